@@ -1,0 +1,52 @@
+Partial Class Frm_ListMostariyan
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents tt6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ch8 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch7 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch6 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch3 As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ch9 As System.Windows.Forms.CheckBox
+    Friend WithEvents tt9 As System.Windows.Forms.TextBox
+    Friend WithEvents tt8 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents DataGridView1 As Janus.Windows.GridEX.GridEX
+    Friend WithEvents tt14 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt19 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt13 As System.Windows.Forms.TextBox
+    Friend WithEvents tt18 As System.Windows.Forms.TextBox
+    Friend WithEvents tt15 As System.Windows.Forms.TextBox
+End Class

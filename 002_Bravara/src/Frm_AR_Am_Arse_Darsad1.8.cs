@@ -1,0 +1,386 @@
+using System;
+using System.Data;
+using System.Windows.Forms;
+using FensaroTextbox;
+using DevComponents.DotNetBar.Controls;
+using FarsiMessageBox;
+using Fensaro;
+using Calriro;
+using Miritor;
+using Microsoft.VisualBasic.CompilerServices;
+namespace Bravara
+{
+	public partial class Frm_AR_Am_Arse_Darsad1 : Form
+	{
+		public void SaveZaribParvaneQ()
+		{
+			if (ClsFunction.code_dy.Substring(0, 2) == "04")
+			{
+				DataTable dataTable = new DataTable();
+				dataTable = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
+				bool flag = Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0;
+				if (flag)
+				{
+					dataTable = ClsFunction.FunQry(false, string.Concat(new object[]
+					{
+						"select  Id FROM Table_ER_ZarayebParvaneQ  where  code_dy='",
+						ClsFunction.code_dy,
+						"' and IdZ='",
+						this.CodeList,
+						"'  and KarbariQ='",
+						Conversions.ToString(this.KarbariQ.SelectedIndex),
+						"'  and  DateAs>='",
+						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
+						"/01/01'  and  DateTa<='",
+						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
+						"/12/30' "
+					}));
+					bool flag2 = dataTable.Rows.Count > 0;
+					checked
+					{
+						if (flag2)
+						{
+							bool flag3 = Operators.CompareString(this.flagC, "0", false) == 0;
+							if (flag3)
+							{
+								MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+							}
+							return;
+						}
+					}
+				}
+			}
+			bool flag4 = this.CodeList == 0;
+			if (flag4)
+			{
+				MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+			}
+			else
+			{
+				bool flag5 = Operators.CompareString(((Control)this.TabageQ).Text.Trim(), "", false) == 0;
+				if (flag5)
+				{
+					MsgBox.ShowMessage(0, "لطفا طبقه را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+				}
+				else
+				{
+					bool flag6 = ClsFunction.Val(((Control)this.DarsadQ).Text.Trim()) == 0.0 && ClsFunction.Val(((Control)this.ZaribQ).Text.Trim()) == 0.0;
+					if (flag6)
+					{
+						MsgBox.ShowMessage(0, "لطفا درصد یا ضریب را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+					}
+					else
+					{
+						bool flag7 = ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim()) == 0.0;
+						if (flag7)
+						{
+							MsgBox.ShowMessage(0, "لطفا عرض معبر از را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+						}
+						else
+						{
+							bool flag8 = ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim()) == 0.0;
+							if (flag8)
+							{
+								MsgBox.ShowMessage(0, "لطفا عرض معبر تا را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+							}
+							else
+							{
+								bool flag9 = ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim()) > ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim());
+								if (flag9)
+								{
+									MsgBox.ShowMessage(0, "(عرض معبر از) از (عرض معبر تا) بزرگتر می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+									((Control)this.ArzeAzQ).Focus();
+								}
+								else
+								{
+									bool flag10 = !ClsFunction.IsDate(((Control)this.DateazQ).Text);
+									if (flag10)
+									{
+										MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+									}
+									else
+									{
+										bool flag11 = !ClsFunction.IsDate(((Control)this.DatetaQ).Text) && Operators.CompareString(((Control)this.DatetaQ).Text.Trim(), "", false) != 0;
+										if (flag11)
+										{
+											MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+										}
+										else
+										{
+											bool flag12 = string.Compare(((Control)this.DateazQ).Text, ((Control)this.DatetaQ).Text) == 1 && Operators.CompareString(((Control)this.DatetaQ).Text.Trim(), "", false) != 0;
+											if (flag12)
+											{
+												MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+											}
+											else
+											{
+												bool flag13 = Operators.CompareString(this.flagC, "0", false) == 0;
+												if (flag13)
+												{
+													DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+													DialogResult dialogResult2 = dialogResult;
+													DialogResult dialogResult3 = dialogResult2;
+													if (dialogResult3 != DialogResult.Yes)
+													{
+														((Control)this.Co2).Focus();
+														return;
+													}
+												}
+												bool isNew = this.NewButton.Enabled;
+												checked
+												{
+													if (isNew)
+													{
+														ClsFunction.FunQry(false, string.Concat(new string[]
+														{
+															" insert into Table_ER_ZarayebParvaneQ(  IdZ, Id, Karbari, Tabage, DateAs, DateTa, Darsad, Zarib, ArzeMabarAz, ArzeMabarTa, Sharh,code_dy)values(N'",
+															Conversions.ToString(this.CodeList),
+															"','",
+															Conversions.ToString(ClsFunction.MaxIdBedomDeh("Table_ER_ZarayebParvaneQ", "", "   and IdZ='" + Conversions.ToString(this.CodeList) + "' ")),
+															"','",
+															Conversions.ToString(this.KarbariQ.SelectedIndex),
+															"','",
+															ClsFunction.toPersianSQL(((Control)this.TabageQ).Text.Trim()),
+															"','",
+															((Control)this.DateazQ).Text.Replace("'", "''"),
+															"','",
+															((Control)this.DatetaQ).Text.Replace("'", "''"),
+															"','",
+															Conversions.ToString(ClsFunction.Val(((Control)this.DarsadQ).Text)),
+															"','",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ZaribQ).Text)),
+															"','",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeAzQ).Text)),
+															"','",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeTaQ).Text)),
+															"',N'",
+															ClsFunction.toPersianSQL(((Control)this.SharhQ).Text.Trim()),
+															"','",
+															ClsFunction.code_dy,
+															"')  "
+														}));
+														this.Sharh_Save_DeleteDaftarche();
+														ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Conversions.ToString(Classfrm.dRemoteDate.Second), "ثبت", "دهیاری", this.Text.Trim(), this.Sharh_save_deleteDaftarche, "");
+														this.Sharh_save_deleteDaftarche = "";
+														this.dgcount = 1;
+													}
+													bool isEdit = !this.NewButton.Enabled;
+													if (isEdit)
+													{
+														ClsFunction.FunQry(false, string.Concat(new string[]
+														{
+															"update Table_ER_ZarayebParvaneQ set Sharh=N'",
+															ClsFunction.toPersianSQL(((Control)this.SharhQ).Text.Trim()),
+															"',Karbari='",
+															Conversions.ToString(this.KarbariQ.SelectedIndex),
+															"', Tabage=N'",
+															ClsFunction.toPersianSQL(((Control)this.TabageQ).Text.Trim()),
+															"'  ,DateAs='",
+															((Control)this.DateazQ).Text.Trim().Replace("'", "''"),
+															"',DateTa='",
+															((Control)this.DatetaQ).Text.Trim().Replace("'", "''"),
+															"',Darsad=",
+															Conversions.ToString(ClsFunction.Val(((Control)this.DarsadQ).Text.Trim())),
+															",Zarib=",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ZaribQ).Text.Trim())),
+															",ArzeMabarAz=",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim())),
+															",ArzeMabarTa=",
+															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim())),
+															" where  code_dy='",
+															ClsFunction.code_dy,
+															"'  and   Id = '",
+															((Control)this.TIdQ).Text.Trim().Replace("'", "''"),
+															"' and  IdZ='",
+															Conversions.ToString(this.CodeList),
+															"'  "
+														}));
+														this.dgcount = 1;
+													}
+													bool flag14 = Operators.CompareString(this.flagC, "0", false) == 0;
+													if (flag14)
+													{
+														this.ResetDarsadParvaneQ();
+													}
+												}
+											}
+										}
+									}
+								}
+							}
+						}
+					}
+				}
+			}
+		}
+
+		public void SaveZaribAtash()
+		{
+			if (ClsFunction.code_dy.Substring(0, 2) == "04")
+			{
+				DataTable dataTable = new DataTable();
+				dataTable = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
+				bool flag = Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0;
+				if (flag)
+				{
+					dataTable = ClsFunction.FunQry(false, string.Concat(new object[]
+					{
+						"select  Id FROM Table_ER_ZarayebListAtash  where  code_dy='",
+						ClsFunction.code_dy,
+						"' and  IdZ='",
+						this.CodeList,
+						"'  and CoKA='",
+						this.CoKA.SelectedIndex,
+						"' and TDateAsA>='",
+						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
+						"/01/01'  and  TDateTaA<='",
+						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
+						"/12/30' "
+					}));
+					bool flag2 = dataTable.Rows.Count > 0;
+					checked
+					{
+						if (flag2)
+						{
+							bool flag3 = Operators.CompareString(this.flagC, "0", false) == 0;
+							if (flag3)
+							{
+								MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+							}
+							return;
+						}
+					}
+				}
+			}
+			bool flag4 = this.CodeList == 0;
+			if (flag4)
+			{
+				MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+			}
+			else
+			{
+				bool flag5 = ClsFunction.Val(((Control)this.TMasahatTaA).Text.Trim()) == 0.0;
+				if (flag5)
+				{
+					MsgBox.ShowMessage(0, "لطفا مساحت را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+					((Control)this.TMasahatTaA).Focus();
+				}
+				else
+				{
+					bool flag6 = ClsFunction.Val(((Control)this.TMabAt).Text.Trim()) == 0.0;
+					if (flag6)
+					{
+						MsgBox.ShowMessage(0, "لطفا مبلغ وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+						((Control)this.TMabAt).Focus();
+					}
+					else
+					{
+						bool flag7 = !ClsFunction.IsDate(((Control)this.TDateAsA).Text);
+						if (flag7)
+						{
+							MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+							((Control)this.TDateAsA).Focus();
+						}
+						else
+						{
+							bool flag8 = !ClsFunction.IsDate(((Control)this.TDateTaA).Text) && Operators.CompareString(((Control)this.TDateTaA).Text.Trim(), "", false) != 0;
+							if (flag8)
+							{
+								MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+								((Control)this.TDateTaA).Focus();
+							}
+							else
+							{
+								bool flag9 = string.Compare(((Control)this.TDateAsA).Text, ((Control)this.TDateTaA).Text) == 1 && Operators.CompareString(((Control)this.TDateTaA).Text.Trim(), "", false) != 0;
+								if (flag9)
+								{
+									MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+									((Control)this.TDateAsA).Focus();
+								}
+								else
+								{
+									bool flag10 = Operators.CompareString(this.flagC, "0", false) == 0;
+									if (flag10)
+									{
+										DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+										DialogResult dialogResult2 = dialogResult;
+										DialogResult dialogResult3 = dialogResult2;
+										if (dialogResult3 != DialogResult.Yes)
+										{
+											((Control)this.CoKA).Focus();
+											return;
+										}
+									}
+									bool isNew = this.NewButton.Enabled;
+									checked
+									{
+										if (isNew)
+										{
+											ClsFunction.FunQry(false, string.Concat(new string[]
+											{
+												" insert into Table_ER_ZarayebListAtash(  IdZ, Id, CoKA, TDateAsA, TDateTaA, TMasahatTaA,TMabAt, TSharhA,code_dy)values(N'",
+												Conversions.ToString(this.CodeList),
+												"','",
+												Conversions.ToString(ClsFunction.MaxIdBedomDeh("Table_ER_ZarayebListAtash", "", "  and IdZ='" + Conversions.ToString(this.CodeList) + "'")),
+												"','",
+												Conversions.ToString(this.CoKA.SelectedIndex),
+												"','",
+												((Control)this.TDateAsA).Text.Replace("'", "''"),
+												"','",
+												((Control)this.TDateTaA).Text.Replace("'", "''"),
+												"','",
+												Conversions.ToString(ClsFunction.Val(((Control)this.TMasahatTaA).Text)),
+												"','",
+												Conversions.ToString(ClsFunction.Val(((Control)this.TMabAt).Text)),
+												"',N'",
+												ClsFunction.toPersianSQL(((Control)this.TSharhA).Text.Trim()),
+												"','",
+												ClsFunction.code_dy,
+												"')  "
+											}));
+											ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Conversions.ToString(Classfrm.dRemoteDate.Second), "ثبت", "دهیاری", this.Text.Trim(), this.Sharh_save_deleteDaftarche, "");
+											this.Sharh_save_deleteDaftarche = "";
+											this.dgcount = 1;
+										}
+										bool isEdit = !this.NewButton.Enabled;
+										if (isEdit)
+										{
+											ClsFunction.FunQry(false, string.Concat(new string[]
+											{
+												"update Table_ER_ZarayebListAtash set CoKA='",
+												Conversions.ToString(this.CoKA.SelectedIndex),
+												"', TDateAsA='",
+												((Control)this.TDateAsA).Text.Trim().Replace("'", "''"),
+												"', TDateTaA='",
+												((Control)this.TDateTaA).Text.Trim().Replace("'", "''"),
+												"', TMasahatTaA='",
+												((Control)this.TMasahatTaA).Text.Trim().Replace("'", "''"),
+												"',TMabAt='",
+												((Control)this.TMabAt).Text.Trim().Replace("'", "''"),
+												"', TSharhA='",
+												((Control)this.TSharhA).Text.Trim().Replace("'", "''"),
+												"' where Id = '",
+												((Control)this.TIdDPA).Text.Trim().Replace("'", "''"),
+												"' and  IdZ='",
+												Conversions.ToString(this.CodeList),
+												"' and code_dy='",
+												ClsFunction.code_dy,
+												"'  "
+											}));
+											this.dgcount = 1;
+										}
+										bool flag11 = Operators.CompareString(this.flagC, "0", false) == 0;
+										if (flag11)
+										{
+											this.ResetDarsadAtash();
+										}
+									}
+								}
+							}
+						}
+					}
+				}
+			}
+		}
+	}
+}

@@ -1,0 +1,215 @@
+Imports DevComponents.DotNetBar.Controls
+
+Imports System.Globalization
+Public Class TextboxX_fensaroAll
+    Inherits TextBoxX
+
+    Private myTypeAll As TypeAll
+    Private myNoeEjbariAll As NoeEjbariAll
+
+    <System.ComponentModel.DefaultValue("Normal_Persian")> _
+    <System.ComponentModel.Description("وقتی نوع جدا کننده انتخاب شود مقدار بدون ویرگول(مقدار عددی تکست باکس)از تگ تکست باکس قابل بازیابی است")> _
+    Public Property TypeAll() As TypeAll
+        Get
+            Return myTypeAll
+        End Get
+        Set(ByVal value As TypeAll)
+            myTypeAll = value
+        End Set
+    End Property
+
+    Public Property NoeEjbariAll() As NoeEjbariAll
+        Get
+            Return myNoeEjbariAll
+        End Get
+        Set(ByVal value As NoeEjbariAll)
+            myNoeEjbariAll = value
+        End Set
+    End Property
+
+    Private Sub TextboxX_fensaro_ChangeUICues(ByVal sender As Object, ByVal e As System.Windows.Forms.UICuesEventArgs) Handles Me.ChangeUICues
+        ' Required fields stay LemonChiffon while blank. The same check runs in several events so
+        ' the shading follows every change.
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+
+            Else
+                Me.BackColor = Color.White
+            End If
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+    Private Sub TextboxX_fensaro_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+
+            Else
+                Me.BackColor = Color.White
+            End If
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+    Private Sub TextboxX_fensaro_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+        If myTypeAll = TypeAll.Normal_English Then
+            InputLanguage.CurrentInputLanguage = InputLanguage.FromCulture(New CultureInfo("En"))
+        ElseIf myTypeAll = TypeAll.Normal_Persian Then
+            InputLanguage.CurrentInputLanguage = InputLanguage.FromCulture(New CultureInfo("Fa"))
+        ElseIf myTypeAll = TypeAll.shamsi_date Then
+            ' Ten characters is exactly the "####/##/##" form.
+            Me.MaxLength = 10
+        End If
+    End Sub
+
+    Private Sub TextboxX_fensaro_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' On Enter, a date whose converted form fails IsDate is rejected. A blank field passes
+        ' only when it is not required.
+        If myTypeAll = TypeAll.shamsi_date And Not IsDate(shamsi_to_miliadi.tabdil(Me.Text)) And e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            If Not Me.Text.Trim = "" Then
+
+
+                Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ElseIf myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+
+                Pmsgbox.ShowMessage(1, "لطفا تاریخ را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Return
+            End If
+            ' A wrong or missing date is cleared and focus stays here.
+            Me.SelectAll()
+            Me.Clear()
+            Me.Focus()
+        ElseIf myNoeEjbariAll = NoeEjbariAll.Ejbari And Not (myTypeAll = TypeAll.shamsi_date) And Me.Text.Trim = "" And e.KeyCode = Keys.Enter Then
+            e.Handled = True
+
+            Pmsgbox.ShowMessage(1, "لطفا اطلاعات را وارد نماید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Me.Focus()
+
+        End If
+    End Sub
+
+    Private Sub Class1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        If myTypeAll = TypeAll.Numeric Or myTypeAll = TypeAll.separators Or myTypeAll = TypeAll.NumericBaSefr Then
+
+            ' Numeric mode blocks a leading zero. NumericBaSefr does not.
+            If myTypeAll = TypeAll.Numeric And Me.Text.Trim = "" And e.KeyChar = "0" Then
+                e.KeyChar = Chr(0)
+            End If
+            'مجاز به فرستادن اعداد به تکست باکس هستیم
+            If Not IsNumeric(e.KeyChar) And Not Asc(e.KeyChar) = 8 Then
+                e.KeyChar = Chr(0)
+            End If
+        End If
+
+    End Sub
+
+    Private Sub Class1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+        ' Multiline boxes need Enter for new lines, so only single-line boxes select all on Enter.
+        If (Not Me.Multiline And (e.KeyCode = Keys.Enter)) Or (e.KeyCode = Keys.Down) Or (e.KeyCode = Keys.Up) Then Me.SelectAll()
+
+    End Sub
+    Private Sub Class1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+        ' An invalid date is cleared silently on leaving. The keyboard goes back to Persian only
+        ' on the other branch.
+        If myTypeAll = TypeAll.shamsi_date And Not IsDate(shamsi_to_miliadi.tabdil(Me.Text)) Then
+            Me.Clear()
+        Else
+            InputLanguage.CurrentInputLanguage = InputLanguage.FromCulture(New CultureInfo("Fa"))
+        End If
+
+    End Sub
+
+    Private Sub Class1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.TextChanged
+        If myTypeAll = TypeAll.separators Then
+            ' Strips the commas and regroups the digits, so "1234567" shows as "1,234,567". A
+            ' value of 0 formats as an empty string under this pattern.
+            Me.Text = Format(Val(Replace(Me.Text, ",", "")), "###,###,###,###")
+            ' Tag keeps the plain number, 1234567 in the example above, so callers need not strip
+            ' the commas themselves.
+            Me.Tag = Val(Replace(Me.Text, ",", ""))
+            ' Rewriting Text moves the caret, so it is put back at the end to let typing continue.
+            Me.SelectionStart = Len(Me.Text)
+        End If
+        If myTypeAll = TypeAll.shamsi_date Then
+            ' A date left as only slashes, or blank, is cleared instead of being formatted.
+            If Not Trim(Me.Text) = "//" And Not Trim(Me.Text) = "" Then
+                ' Drops the slashes and regroups the digits, so "14020115" shows as "1402/01/15".
+                Me.Text = Format(Val(Replace(Me.Text, "/", "")), "####/##/##")
+                Me.SelectionStart = Len(Me.Text)
+            Else
+                Me.Clear()
+            End If
+        End If
+
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+
+            Else
+                Me.BackColor = Color.White
+            End If
+
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+    Public Sub New()
+        MyBase.New()
+
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+            Else
+                Me.BackColor = Color.White
+            End If
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+    Private Sub TextboxX_fensaro_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Validated
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+            Else
+                Me.BackColor = Color.White
+            End If
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+    Private Sub TextboxX_fensaro_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If myNoeEjbariAll = NoeEjbariAll.Ejbari Then
+            If Me.Text.Trim = "" Then
+                Me.BackColor = Color.LemonChiffon
+            Else
+                Me.BackColor = Color.White
+            End If
+        Else
+            Me.BackColor = Color.White
+        End If
+    End Sub
+
+End Class
+
+Public Enum TypeAll
+    Normal_Persian
+    Normal_English
+    Numeric
+    NumericBaSefr
+    separators
+    shamsi_date
+End Enum
+
+Public Enum NoeEjbariAll
+    GerEjbari
+    Ejbari
+End Enum

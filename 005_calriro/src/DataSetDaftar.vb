@@ -1,0 +1,4 @@
+Partial Class DataSetDaftar
+    Partial Class sanadADataTable
+    End Class
+End Class

@@ -1,0 +1,7 @@
+Partial Class DataSetDaftarKol
+
+    Partial Class daftar_kolADataTable
+
+    End Class
+
+End Class

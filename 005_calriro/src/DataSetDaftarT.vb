@@ -1,0 +1,5 @@
+Partial Class DataSetDaftarT
+    Partial Class daftar_tafslilADataTable
+    End Class
+
+End Class

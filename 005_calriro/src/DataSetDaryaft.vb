@@ -1,0 +1,2 @@
+Partial Public Class DataSetDaryaft
+End Class

@@ -1,0 +1,175 @@
+Option Compare Text
+Imports System.Data.SqlClient
+Partial Public Class Form_Budget_Motamem_Daramad_p
+    Inherits System.Windows.Forms.Form
+
+    Private Sub TextBoxX11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX11.KeyDown
+        If e.KeyCode = 39 Then
+
+            TextBoxX12.Focus()
+        End If
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(4)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub TextBoxX12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX12.KeyDown
+        If e.KeyCode = 37 Then
+
+            TextBoxX11.Focus()
+
+        End If
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(4)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub TextBoxX20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX20.KeyDown
+        Try
+            DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+            Me.ActiveControl = DataGridView1
+            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
+        Catch ex As Exception
+        End Try
+    End Sub
+    Private Sub TextBoxX20_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX20.TextChanged
+        TextBoxX20.Text = Format((Val(Replace(TextBoxX20.Text, "/", ""))), "####/##/##")
+        TextBoxX20.SelectionStart = Len(TextBoxX20.Text)
+    End Sub
+
+    Private Sub TextBoxX3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX3.TextChanged
+        TextBoxX3.Text = Format(CDec(Replace(TextBoxX3.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX3.SelectionStart = Len(TextBoxX3.Text)
+    End Sub
+
+    Private Sub TextBoxX1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX1.TextChanged
+        TextBoxX1.Text = Format(CDec(Replace(TextBoxX1.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX1.SelectionStart = Len(TextBoxX1.Text)
+    End Sub
+
+    Private Sub TextBoxX2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX2.TextChanged
+        TextBoxX2.Text = Format(CDec(Replace(TextBoxX2.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX2.SelectionStart = Len(TextBoxX2.Text)
+    End Sub
+    Private Sub TextBoxX4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX4.TextChanged
+        TextBoxX4.Text = Format(CDec(Replace(TextBoxX4.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX4.SelectionStart = Len(TextBoxX4.Text)
+    End Sub
+    Private Sub TextBoxX6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX6.TextChanged
+        TextBoxX6.Text = Format(CDec(Replace(TextBoxX6.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX6.SelectionStart = Len(TextBoxX6.Text)
+    End Sub
+    Private Sub TextBoxX7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX7.TextChanged
+        TextBoxX7.Text = Format(CDec(Replace(TextBoxX7.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX7.SelectionStart = Len(TextBoxX7.Text)
+    End Sub
+    Private Sub TextBoxX5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX5.TextChanged
+        TextBoxX5.Text = Format(CDec(Replace(TextBoxX5.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX5.SelectionStart = Len(TextBoxX5.Text)
+        If CDec(Replace(TextBoxX5.Text, ",", "")) > 0 Then
+            LabelX7.Text = "کمک اعتبار جاری به عمرانی"
+        Else
+            LabelX7.Text = "اختلاف جاری"
+        End If
+    End Sub
+    Private Sub TextBoxX9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX9.TextChanged
+        TextBoxX9.Text = Format(CDec(Replace(TextBoxX9.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX9.SelectionStart = Len(TextBoxX9.Text)
+    End Sub
+
+    Private Sub TextBoxX10_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX10.TextChanged
+        TextBoxX10.Text = Format(CDec(Replace(TextBoxX10.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX10.SelectionStart = Len(TextBoxX10.Text)
+    End Sub
+    Private Sub TextBoxX8_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX8.TextChanged
+        TextBoxX8.Text = Format(CDec(Replace(TextBoxX8.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBoxX8.SelectionStart = Len(TextBoxX8.Text)
+    End Sub
+    Private Sub dg_show()
+        Dim dt As New DataTable
+        Dim Sql As String
+        Sql = "select code_h_t2,name_t2,mab_boje_m ,sahm_jari_m,mab_boje_motamem_p, sahm_jarie_motamem_p,code_g,code_k,code_m,code_t, code_t2,'1' as noe,(select  round( sum(mab_bas-mab_bad)/" & TagsimArgam & ",0) from sanad  where  noe<>1 and noe<>2 and   code_g=a.code_g  and   code_k=a.code_k  and   code_m=a.code_m  and   code_t=a.code_t  and   code_t2=a.code_t2 " _
+            & " and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & ") as maba "
+        Sql = Sql + " , (SELECT top(1)  name_k FROM  kol_hasab as a1 where a.salmali=salmali and  a.code_dy=code_dy   and  a.code_da=code_da   and  a.code_g=code_g     and  a.code_k=code_k )  as name1  "
+        Sql = Sql + " ,(SELECT  top(1)  name_m FROM moein_hasab as a2 where a.salmali=salmali and  a.code_dy=code_dy   and  a.code_da=code_da   and  a.code_g=code_g   and  a.code_k=code_k    and  a.code_m=code_m     )  as name2  " _
+               & " ,(SELECT  top(1)  name_t FROM tafsili_hasab as a3 where a.salmali=salmali and  a.code_dy=code_dy   and  a.code_da=code_da   and  a.code_g=code_g     and  a.code_k=code_k  and  a.code_m=code_m    and  a.code_t=code_t   )  as name3  "
+        Sql = Sql & " from budje_pishnahadi_daramad_show as a where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & s1 & s2 & " and code_g='" & CodeGDaramad & "' " _
+            & " union select '','جمع',sum(mab_boje_m) ,'0',sum(mab_boje_motamem_p), '0','0','0','0','0', '0' ,'2' as noe,(select round( sum(mab_bas-mab_bad)/" & TagsimArgam & ",0)  from sanad  where  noe<>1 and noe<>2 and  code_g='" & CodeGDaramad & "' " _
+            & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & ") as maba" & ",'','',''  " _
+            & " from budje_pishnahadi_daramad_show where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & s1 & s2 & " and code_g='" & CodeGDaramad & "'  " _
+            & " order by noe, code_h_t2   "
+        dt = objDbfunctions.FunQry(Sql, ClsFunction.DataType.DataTable)
+
+
+        DataGridView1.DataSource = Nothing
+
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dt
+        DataGridView1.Columns(0).DataPropertyName = "code_h_t2"
+        DataGridView1.Columns(1).DataPropertyName = "name_t2"
+        DataGridView1.Columns(2).DataPropertyName = "mab_boje_m"
+        DataGridView1.Columns(3).DataPropertyName = "sahm_jari_m"
+        DataGridView1.Columns(4).DataPropertyName = "mab_boje_motamem_p"
+        DataGridView1.Columns(5).DataPropertyName = "sahm_jarie_motamem_p"
+
+        DataGridView1.Columns(6).DataPropertyName = "code_g"
+        DataGridView1.Columns(7).DataPropertyName = "code_k"
+        DataGridView1.Columns(8).DataPropertyName = "code_m"
+        DataGridView1.Columns(9).DataPropertyName = "code_t"
+        DataGridView1.Columns(10).DataPropertyName = "code_t2"
+        DataGridView1.Columns(11).DataPropertyName = "maba"
+        DataGridView1.Columns(12).DataPropertyName = "name3"
+        DataGridView1.Columns(13).DataPropertyName = "name2"
+        DataGridView1.Columns(14).DataPropertyName = "name1"
+
+
+
+        DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+        DataGridView1.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridView1.Columns(10).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        If set_narmafzar.NoeMali = 5 Then
+
+            DataGridView1.Columns(3).Visible = False
+            DataGridView1.Columns(2).Width = 155
+            DataGridView1.Columns(5).Visible = False
+            DataGridView1.Columns(4).Width = 175
+        End If
+
+        If dt.Rows.Count > 0 Then
+            DataGridView1.Rows(DataGridView1.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightYellow
+        End If
+
+
+        Try
+            If jostajo = True Then
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+            Else
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(4)
+            End If
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+End Class

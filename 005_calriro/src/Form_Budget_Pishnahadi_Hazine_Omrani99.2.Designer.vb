@@ -1,0 +1,57 @@
+Partial Class Form_Budget_Pishnahadi_Hazine_Omrani99
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX8 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX9 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX10 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX5 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX6 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX7 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX2 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX3 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX4 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX1 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t3 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t8 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t4 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t6 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t5 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents r1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents c7 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents c6 As DevComponents.DotNetBar.Controls.CheckBoxX
+End Class

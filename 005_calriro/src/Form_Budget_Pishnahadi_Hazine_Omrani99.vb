@@ -1,0 +1,104 @@
+Option Compare Text
+Imports comboBox_fensaro900411.ComboClass
+Imports DevComponents.DotNetBar
+Imports System.Reflection.MethodBase
+Imports System.Data.OleDb
+Imports fensaro_ini_class
+Imports System.Data.SqlClient
+Imports System.Math
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents ثبتبودجهپیشنهادیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelX31 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX30 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents t2 As calriro.fensaroTexbox.TextboxX_fensaro
+    ''' <summary>
+    ''' The same naming rule applies here, since this item is also referenced by its literal
+    ''' identifier.
+    ''' </summary>
+    Friend WithEvents تنظیماتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    ''' <summary>
+    ''' Option Compare Text applies to this whole file, so = and &lt;&gt; on these strings ignore
+    ''' case. These fields stay Nothing until something assigns them.
+    ''' </summary>
+    Public noe_form As String
+    Public noe_filde As String
+    ''' <summary>
+    ''' Unlike the fields around it, this one is Private, so only code in this class can set it.
+    ''' </summary>
+    Private date_form As String
+    ''' <summary>
+    ''' Both Booleans start False. Being Public, they can be set or read by the caller before or
+    ''' after the form is shown.
+    ''' </summary>
+    Public sabt_form As Boolean
+    Public flag As Boolean
+    ''' <summary>
+    ''' These Public fields can be written from outside the form. Each one reads 0 until it is
+    ''' assigned, so code that reads them cannot tell an unset value from a real 0.
+    ''' </summary>
+    Public code_g, code_k, code_m, code_t, code_t2 As Integer
+    ''' <summary>
+    ''' This is a form-level counter, not a local. Every method of this instance shares it, and it
+    ''' is not reset between calls unless code does so. It is set to 0 before the rest of the
+    ''' constructor runs.
+    ''' </summary>
+    Dim i As Integer = 0
+    ''' <summary>
+    ''' These are Private and start at 0, the Integer default.
+    ''' </summary>
+    Dim code_amaliat, code_vahed As Integer
+
+    ''' <summary>
+    ''' InitializeComponent must run before any control is used, because every WithEvents field
+    ''' above is Nothing until it creates and assigns them.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally block makes sure the base Form is disposed even if disposing the component
+        ' container throws. Without it, the window handle and child controls could be left alive
+        ' after a failed cleanup.
+        Try
+            ' components stays Nothing when no designer component needed the container, so it is
+            ' checked first. When disposing is False the call comes from the finalizer, and
+            ' managed objects must not be touched, so the container is skipped.
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            ' This runs on both the True and False paths, and it must run last so the base class
+            ' releases the handle after the owned components are gone.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class

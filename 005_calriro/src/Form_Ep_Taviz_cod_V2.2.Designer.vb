@@ -1,0 +1,63 @@
+Partial Class Form_Ep_Taviz_Cod_V2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem5 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel7 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents DataGridView6 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupPanel9 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents TextboxX_fensaroAll44 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll45 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX43 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX44 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextboxX_fensaroAll46 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX45 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TabItem4 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents r4 As System.Windows.Forms.RadioButton
+    Friend WithEvents r3 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents r2 As System.Windows.Forms.RadioButton
+    Friend WithEvents r1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents t4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents t14 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n14 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t12 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n12 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t13 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n13 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t11 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n11 As DevComponents.DotNetBar.Controls.TextBoxX
+
+End Class

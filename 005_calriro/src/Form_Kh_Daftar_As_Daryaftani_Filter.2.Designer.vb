@@ -1,0 +1,49 @@
+Partial Class Form_Kh_Daftar_As_Daryaftani_Filter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents GroupPanel5 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX27 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t27 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t50 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t42 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t33 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t25 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t51 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t43 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t34 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t26 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t53 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t45 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t36 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t28 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t52 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t44 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t35 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents t54 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t46 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t37 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t29 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t55 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t47 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t39 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t30 As calriro.fensaroTexbox.TextboxX_fensaro
+End Class

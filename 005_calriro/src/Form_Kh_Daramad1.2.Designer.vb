@@ -1,0 +1,52 @@
+Partial Class Form_Kh_Daramad1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents دفتردرآمدفیشToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعریفحسابToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعریفحسابوابستهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعریفبانکToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ListBox4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ListBox3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ListBox5 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ListBox2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t23 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t22 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t24 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents تغییراتتاریختوافقشدهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tab2 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TextBoxX5 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX6 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t55 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX27 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t56 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t53 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t54 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t51 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t52 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t57 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX34 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t21 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents t4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t1 As DevComponents.DotNetBar.Controls.TextBoxX
+End Class

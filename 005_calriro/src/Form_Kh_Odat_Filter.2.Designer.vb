@@ -1,0 +1,61 @@
+Partial Class Form_Kh_Odat_Filter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents t18 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t20 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t17 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t19 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t14 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t16 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t13 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t15 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t10 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t12 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t9 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t11 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t8 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t6 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t5 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t3 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t7 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents t22 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t24 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t21 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t23 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents c1 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form_Main_mali_a1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents خالیکردنپایکاهدادهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents t_d_t As System.Windows.Forms.TextBox
+    Friend WithEvents t_d_s As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents دربارهماToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعویضکدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents دریافتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents دریافتToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents نقدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents وصولوبرگشتیاسناددریافتیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents عودتاسناددریافتیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents اولدورهاسناددریافتنینزدصندوقToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents اولدورهاسناددریافتنینزدبانکToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents اولدورهاسناددریافتنیواگذارشدهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents درآمدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ثبتدرآمدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مروردرآمدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مروردرآمدریزToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DockContainerItem10 As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents DockContainerItem11 As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents تعریفبانکهاToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents بودجهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ثبتبودجهمصوبToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ثبتمتممبودجهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DockSite3 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite4 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite1 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents Bar1 As DevComponents.DotNetBar.Bar
+    Friend WithEvents PanelDockContainer1 As DevComponents.DotNetBar.PanelDockContainer
+    Friend WithEvents PanelDockContainer2 As DevComponents.DotNetBar.PanelDockContainer
+    Friend WithEvents SideBar2 As DevComponents.DotNetBar.SideBar
+    Friend WithEvents SideBarPanelItem10 As DevComponents.DotNetBar.SideBarPanelItem
+    Friend WithEvents ButtonItem37 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem6 As DevComponents.DotNetBar.ButtonItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form_Tanzimat1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents c1 As System.Windows.Forms.CheckBox
+    Friend WithEvents c3 As System.Windows.Forms.CheckBox
+    Friend WithEvents c2 As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents حذفToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents t_d_s As System.Windows.Forms.TextBox
+    Friend WithEvents t_d_t As System.Windows.Forms.TextBox
+    Friend WithEvents TextboxX_fensaro2 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextboxX_fensaro1 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TabItem6 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel5 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem5 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents GroupPanel7 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox9 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ch4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tcd As System.Windows.Forms.TextBox
+    Friend WithEvents TextboxX_fensaro3 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents c9 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TGT As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn59 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TDa As System.Windows.Forms.TextBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TextboxX_fensaro8 As fensaroTexbox.TextboxX_fensaro
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form_Taraze_Jame
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents t51 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n51 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tT18 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT17 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents tT15 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT13 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT16 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents RadioButtonT2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonT1 As System.Windows.Forms.RadioButton
+    Friend WithEvents tT14 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents t56 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n56 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t55 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n55 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t54 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n54 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t53 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n53 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t52 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents n52 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents DockSite2 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite1 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite3 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite4 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite5 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite6 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite7 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite8 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DotNetBarManager1 As DevComponents.DotNetBar.DotNetBarManager
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,6 @@
+Partial Class tara_t
+    Partial Public Class tarazDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,241 @@
+Partial Public Class Form_sabt_sanada
+    Inherits System.Windows.Forms.Form
+
+    Private con As SqlClient.SqlConnection
+
+    ''' <summary>
+    ''' Fills the grid with unposted vouchers of the current fiscal year, narrowed by cheque date
+    ''' when a cheque screen calls it, then moves to the row whose date matches the calling form.
+    ''' </summary>
+    Private Sub Form18_e_sanad_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim dgvcs As New Windows.Forms.DataGridViewCellStyle
+
+
+
+        dgvcs.BackColor = Color.WhiteSmoke
+        DataGridView2.AlternatingRowsDefaultCellStyle = dgvcs
+        Try
+
+
+        Catch ex As Exception
+
+        End Try
+
+        Dim da9 As New SqlClient.SqlDataAdapter
+        Dim ds As New DataSet
+        Dim i As Integer
+        da9.SelectCommand = New SqlClient.SqlCommand
+        da9.SelectCommand.Connection = Form_voroda.con
+        da9.SelectCommand.CommandText = "SELECT code_s,date FROM  sanad1  where sabt='false' and  salmali=@salmali"
+        ' @date is added even though this query ignores it, because the cheque branches below only
+        ' swap the text and set Parameters("@date"), which would throw if it were missing.
+        da9.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        da9.SelectCommand.Parameters.AddWithValue("@date", "")
+
+        If Form_chek_moshtary_a.Visible = True Then
+            If Form_chek_moshtary_a.TabControl1.SelectedTab.Name = "TabPage2" And Trim(Form_chek_moshtary_a.TextBox13.Text) = "4" Then
+
+                Dim t As String = ""
+                If Form_chek_moshtary_a.DataGridView2.Rows.Count > 0 Then
+                    For i = 0 To Form_chek_moshtary_a.DataGridView2.Rows.Count - 1
+
+
+                        ' Only ticked rows count. t keeps the largest trimmed text value, so with
+                        ' none ticked it stays empty.
+                        If Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(7).Value = True Then
+                            ' This is a text comparison, so the latest date wins only while every
+                            ' date has the same fixed-width layout.
+                            If Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString) >= t Then
+                                t = Trim(Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(3).Value.ToString)
+                            End If
+                        End If
+
+                    Next
+                End If
+                da9.SelectCommand.CommandText = "SELECT code_s,date FROM  sanad1  where sabt='false' and date >=@date and  salmali=@salmali"
+                da9.SelectCommand.Parameters("@date").Value = t
+            End If
+        End If
+        ' This runs after the customer-cheque branch, so when both apply this date replaces the
+        ' earlier one.
+        If Form_chek_sherkat_a.Visible = True And Form_chek_sherkat_a.TextBox13.Text = "2" Then
+
+            Dim t As String = ""
+            If Form_chek_sherkat_a.DataGridView1.Rows.Count > 0 Then
+                For i = 0 To Form_chek_sherkat_a.DataGridView1.Rows.Count - 1
+
+
+                    If Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(7).Value = True Then
+                        If Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString) >= t Then
+                            t = Trim(Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(3).Value.ToString)
+                        End If
+                    End If
+
+                Next
+            End If
+            da9.SelectCommand.CommandText = "SELECT code_s,date FROM  sanad1  where sabt='false' and date >=@date and  salmali=@salmali"
+            da9.SelectCommand.Parameters("@date").Value = t
+        End If
+
+        da9.SelectCommand.CommandType = CommandType.Text
+        da9.Fill(ds, "sanad1")
+        ' Columns 0 and 1 must already exist in the designer, since they are bound by name here
+        ' rather than generated.
+        DataGridView2.AutoGenerateColumns = False
+        Dim dv As New DataView(ds.Tables("sanad1"))
+        dv.Sort = "code_s"
+        DataGridView2.DataSource = dv
+        DataGridView2.Columns(0).DataPropertyName = "code_s"
+        DataGridView2.Columns(1).DataPropertyName = "date"
+        ds = Nothing
+
+        Me.ActiveControl = DataGridView2
+
+        Dim pid As Integer = -1
+
+        ' The loops never exit early, so the last matching row in the last visible form decides
+        ' the current cell.
+        If Form_factor_kharid_a.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_factor_kharid_a.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    ' Setting CurrentCell raises CellEnter, which selects the whole row.
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+        If Form_factor_b_kharid_A.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_factor_b_kharid_A.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+        End If
+
+        If Form_factor_forosh_a.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_factor_forosh_a.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+        If Form_factor_b_forosh_a.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_factor_b_forosh_a.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+
+        If Form_havala_masraf_dakhalia.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_havala_masraf_dakhalia.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+        If Form_daryaft_a.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_daryaft_a.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+        If Form_pardakhta.Visible = True Then
+            For i = 0 To DataGridView2.Rows.Count - 1
+                If Trim(Form_pardakhta.TextBox2.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                    DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                    pid = 1
+
+                End If
+
+            Next
+
+        End If
+
+        If Form_chek_moshtary_a.Visible = True Or Form_chek_sherkat_a.Visible = True Or Form_chek_moshtary_a.Visible = True Then
+            Try
+                For i = 0 To DataGridView2.Rows.Count - 1
+                    If Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) = RTrim(Form_main.data1) Then
+
+                        DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+                        pid = 1
+
+                    End If
+
+                Next
+
+            Catch ex As Exception
+
+            End Try
+        End If
+
+        Try
+
+            ' With no match, this clears the selection the grid gives its first row. The Try
+            ' covers an empty grid, where CurrentRow is Nothing.
+            If pid = -1 Then
+                DataGridView2.CurrentRow.Selected = False
+
+            End If
+        Catch ex As Exception
+
+        End Try
+
+
+        ' This runs after the deselect step and leaves pid alone, so its match still selects a row
+        ' through CellEnter.
+        Try
+            If Form_sanad_aftatahe_a.Visible = True Then
+                For i = 0 To DataGridView2.Rows.Count - 1
+                    If Trim(Form_sanad_aftatahe_a.TextBox3.Text) = Trim(DataGridView2.Rows(i).Cells(1).Value.ToString) Then
+
+                        DataGridView2.CurrentCell = DataGridView2.Rows(i).Cells(0)
+
+                    End If
+
+                Next
+
+            End If
+        Catch ex As Exception
+
+        End Try
+
+        Me.Focus()
+    End Sub
+
+    Private Sub DataGridView2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+        DataGridView2.CurrentRow.Selected = True
+    End Sub
+
+
+End Class

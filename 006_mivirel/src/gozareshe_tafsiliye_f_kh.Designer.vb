@@ -1,0 +1,246 @@
+Public Class gozareshe_tafsiliye_f_kh
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides Property ResourceName() As String
+		Get
+			Return "gozareshe tafsiliye f_kh.rpt"
+		End Get
+		Set(ByVal value As String)
+			'Do nothing
+		End Set
+	End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set(ByVal value As Boolean)
+            'Do nothing
+        End Set
+    End Property
+
+	Public Overrides Property FullResourceName() As String
+		Get
+			Return "mivirel.gozareshe tafsiliye f_kh.rpt"
+		End Get
+		Set(ByVal value As String)
+			'Do nothing
+		End Set
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(0)
+		End Get
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(1)
+		End Get
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(2)
+		End Get
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(3)
+		End Get
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+	Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+		Get
+			Return Me.ReportDefinition.Sections(4)
+		End Get
+	End Property
+
+	<Global.System.ComponentModel.Browsable(false), _
+ Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+ Public ReadOnly Property Parameter_anbar_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(0)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_anbar_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(1)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_moshtary_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(2)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_moshtary_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(3)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_groh_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(4)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_groh_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(5)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_code_bazaryab_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(6)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_code_bazaryab_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(7)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_factor_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(8)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_factor_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(9)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_kala_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(10)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_date_as() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(11)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_kala_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(12)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_date_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(13)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namanbar_az() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(14)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namanbar_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(15)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namgroh_az() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(16)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namgroh_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(17)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namkala_az() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(18)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_namkala_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(19)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_nammoshtari_az() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(20)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(false), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     Public ReadOnly Property Parameter_nammoshtari_ta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(21)
+        End Get
+    End Property
+End Class

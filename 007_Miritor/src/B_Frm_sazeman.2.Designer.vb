@@ -1,0 +1,52 @@
+Partial Class B_Frm_sazeman
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents TextBox3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBox6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents deleteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents editToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaroAll8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents CheckBox1 As CheckBx.CheckBx
+    Friend WithEvents TextboxX_fensaroAll9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+End Class

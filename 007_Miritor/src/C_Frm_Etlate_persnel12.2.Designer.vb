@@ -1,0 +1,50 @@
+Partial Class C_Frm_Etlate_persnel12
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents ButtonX14 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBox4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox9 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox8 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox11 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents CheckBox8 As CheckBx.CheckBx
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TabControl2 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TextBox6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox5 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX15 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+End Class

@@ -1,0 +1,51 @@
+Partial Class D_Frm_Av_Marefi_Mazaya1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBoxX6 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX9 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX10 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX11 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX12 As CheckBx.CheckBx
+    Friend WithEvents DataGridView4 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents CheckBoxX4 As CheckBx.CheckBx
+    Friend WithEvents TextBox2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX9 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX11 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents انواعاستخدامToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جایگذاریخصوصیاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBx2 As CheckBx.CheckBx
+    Friend WithEvents CheckBx1 As CheckBx.CheckBx
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column22 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

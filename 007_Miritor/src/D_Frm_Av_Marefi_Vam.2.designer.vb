@@ -1,0 +1,53 @@
+Partial Class D_Frm_Av_Marefi_Vam
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents TabControl2 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ComboBox3 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ComboBox6 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBoxX9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX10 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBox2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBox3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents CheckBoxX4 As CheckBx.CheckBx
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxX2 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX3 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX9 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX10 As CheckBx.CheckBx
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox1 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox7 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBoxX5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+End Class

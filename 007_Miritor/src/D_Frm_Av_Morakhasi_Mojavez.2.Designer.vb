@@ -1,0 +1,51 @@
+Partial Class D_Frm_Av_Morakhasi_Mojavez
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents EditToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeleteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents newToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TextBoxX16 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents mm_az As fensaro.TextboxX_fensaroAll
+    Friend WithEvents date_end As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBox7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBox6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents date_start As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBox5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents modat As fensaro.TextboxX_fensaroAll
+    Friend WithEvents p_search As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tarikh_search As fensaro.TextboxX_fensaroAll
+    Friend WithEvents karkard_search As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents in_date As fensaro.TextboxX_fensaroAll
+    Friend WithEvents hh_az As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents jam_hh As fensaro.TextboxX_fensaroAll
+    Friend WithEvents jam_mm As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+End Class

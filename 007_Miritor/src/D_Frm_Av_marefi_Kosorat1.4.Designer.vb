@@ -1,0 +1,4 @@
+Partial Class D_Frm_Av_marefi_Kosorat1
+    Inherits System.Windows.Forms.Form
+
+End Class

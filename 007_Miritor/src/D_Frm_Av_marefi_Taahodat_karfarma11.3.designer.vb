@@ -1,0 +1,54 @@
+Partial Class D_Frm_Av_marefi_Taahodat_karfarma11
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents CheckBoxX4 As CheckBx.CheckBx
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxX2 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX3 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX9 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX10 As CheckBx.CheckBx
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox1 As combobox_chekad.combobox_chekad
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox7 As combobox_chekad.combobox_chekad
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX11 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ComboBox8 As combobox_chekad.combobox_chekad
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents انواعاستخدامToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جایگذاریخصوصیاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents CheckBoxX6 As CheckBx.CheckBx
+    Friend WithEvents CheckBoxX11 As CheckBx.CheckBx
+    Friend WithEvents CheckBx2 As CheckBx.CheckBx
+    Friend WithEvents CheckBx1 As CheckBx.CheckBx
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column17 As System.Windows.Forms.DataGridViewCheckBoxColumn
+End Class

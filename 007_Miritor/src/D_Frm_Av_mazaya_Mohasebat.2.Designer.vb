@@ -1,0 +1,53 @@
+Partial Class D_Frm_Av_mazaya_Mohasebat
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx3 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents BindingNavigator2 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents saveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents editToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents deleteToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupPanel6 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents orB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents notB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents andB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_float As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents bozorgtarMosaviB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents kuchektarMosaviB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents namosaviB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_0 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents kuchektarB As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_back As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_5 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX18 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX19 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_8 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_9 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_mosavi As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX_7 As DevComponents.DotNetBar.ButtonX
+End Class

@@ -1,0 +1,6 @@
+Partial Class DataSetBimeKhadamat
+    Partial Public Class Bime1DataTable
+
+    End Class
+
+End Class

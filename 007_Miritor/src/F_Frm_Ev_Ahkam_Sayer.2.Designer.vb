@@ -1,0 +1,51 @@
+Partial Class F_Frm_Ev_Ahkam_Sayer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupPanel6 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t9 As fensaro.TextboxX_chekadAll
+    Friend WithEvents c2 As CheckBx.CheckBx
+    Friend WithEvents c3 As CheckBx.CheckBx
+    Friend WithEvents c1 As CheckBx.CheckBx
+    Friend WithEvents c4 As CheckBx.CheckBx
+    Friend WithEvents c5 As CheckBx.CheckBx
+    Friend WithEvents c6 As CheckBx.CheckBx
+    Friend WithEvents t21 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t18 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t12 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t14 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t13 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t11 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t8 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t15 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t5 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t20 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t19 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t17 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t16 As fensaro.TextboxX_chekadAll
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+End Class

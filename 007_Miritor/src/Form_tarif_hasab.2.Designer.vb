@@ -1,0 +1,64 @@
+Partial Class Form_tarif_hasab
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabItem4 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem1 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem2 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem3 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboBoxEx3 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem9 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem10 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem11 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem12 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem13 As DevComponents.Editors.ComboItem
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX10 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX13 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents TabControlPanel4 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem5 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem6 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem7 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem8 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem9 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem10 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem11 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem12 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem13 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem14 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem15 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem16 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem17 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem18 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem19 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem20 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem21 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents NewToolStripButton As System.Windows.Forms.ToolStripButton
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class Frm_Main_payroll
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dlgFileOpenBackground As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents مشخصاتشهرداریToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents معرفیمزایاوکسواتToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پرداختToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پرداختحقوقToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents پرداختبینماهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پرداختمالیاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پرداختبیمهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پرداختعیدیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DockContainerItem6 As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents DockContainerItem10 As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents DockContainerItem9 As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents معرفیکسوراتToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معرفیتعهداتکارفرماToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents اطلاعاتورودیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents انواعحکمToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents حکمکارگزینیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents حکمانفرادیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents حکمگروهیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents حکمکسوروتعهداتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents انفرادیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents گروهیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents وروداطلاعاتماهانهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents محلخدمتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معرفیوامToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents وامفردیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents وامگروهیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents معرفیوامToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents عیدیوپاداشToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ذخیرهسنواتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معرفیذخیرهسنواتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تاریخمبنایمحاسبهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents اولدورهذخیرهسنواتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مرخصیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents مجوزمرخصیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents معرفیمرخصیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents اولدورهمرخصیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents خالیکردنپایگاهدادهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

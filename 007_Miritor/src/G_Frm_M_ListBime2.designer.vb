@@ -1,0 +1,487 @@
+Partial Class G_Frm_M_ListBime2
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(G_Frm_M_ListBime2))
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+        Me.BindingNavigator1 = New System.Windows.Forms.BindingNavigator(Me.components)
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton14 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton12 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.LabelX17 = New DevComponents.DotNetBar.LabelX
+        Me.t1 = New fensaro.TextboxX_fensaroAll
+        Me.LabelX18 = New DevComponents.DotNetBar.LabelX
+        Me.c1 = New combobox_fensaro.combobox_fensaro
+        Me.PanelEx1 = New DevComponents.DotNetBar.PanelEx
+        Me.te2 = New fensaro.TextboxX_fensaroAll
+        Me.te1 = New fensaro.TextboxX_fensaroAll
+        Me.LabelX3 = New DevComponents.DotNetBar.LabelX
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.Combobox_fensaro1 = New combobox_fensaro.combobox_fensaro
+        Me.LabelX2 = New DevComponents.DotNetBar.LabelX
+        Me.ChAll = New System.Windows.Forms.CheckBox
+        Me.LDeh = New DevComponents.DotNetBar.LabelX
+        Me.TDeh = New fensaro.TextboxX_fensaroAll
+        Me.TextboxX_fensaroAll2 = New fensaro.TextboxX_fensaroAll
+        Me.TextboxX_fensaroAll1 = New fensaro.TextboxX_fensaroAll
+        Me.LabelX1 = New DevComponents.DotNetBar.LabelX
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.TextboxX_fensaroAll3 = New fensaro.TextboxX_fensaroAll
+        Me.OfficeFormAdorner1 = New Janus.Windows.Ribbon.OfficeFormAdorner(Me.components)
+        CType(Me.BindingNavigator1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.BindingNavigator1.SuspendLayout()
+        Me.PanelEx1.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.OfficeFormAdorner1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'OpenFileDialog1
+        '
+        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        '
+        'BindingNavigator1
+        '
+        Me.BindingNavigator1.AddNewItem = Nothing
+        Me.BindingNavigator1.CountItem = Nothing
+        Me.BindingNavigator1.DeleteItem = Nothing
+        Me.BindingNavigator1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.BindingNavigator1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator1, Me.ToolStripButton1, Me.ToolStripButton3, Me.ToolStripButton7, Me.ToolStripButton2, Me.ToolStripSeparator2, Me.ToolStripButton14, Me.ToolStripButton8, Me.ToolStripSeparator3, Me.ToolStripButton12, Me.ToolStripSeparator4})
+        Me.BindingNavigator1.Location = New System.Drawing.Point(0, 0)
+        Me.BindingNavigator1.MoveFirstItem = Nothing
+        Me.BindingNavigator1.MoveLastItem = Nothing
+        Me.BindingNavigator1.MoveNextItem = Nothing
+        Me.BindingNavigator1.MovePreviousItem = Nothing
+        Me.BindingNavigator1.Name = "BindingNavigator1"
+        Me.BindingNavigator1.PositionItem = Nothing
+        Me.BindingNavigator1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.BindingNavigator1.Size = New System.Drawing.Size(538, 25)
+        Me.BindingNavigator1.TabIndex = 205
+        Me.BindingNavigator1.Text = "BindingNavigator1"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.BackColor = System.Drawing.Color.Transparent
+        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton1.Image = CType(resources.GetObject("ToolStripButton1.Image"), System.Drawing.Image)
+        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.SystemColors.Control
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.RightToLeftAutoMirrorImage = True
+        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton1.Text = "بازگشت -Esc"
+        '
+        'ToolStripButton3
+        '
+        Me.ToolStripButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton3.Image = CType(resources.GetObject("ToolStripButton3.Image"), System.Drawing.Image)
+        Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton3.Text = "تهیه دیسکت"
+        '
+        'ToolStripButton7
+        '
+        Me.ToolStripButton7.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton7.Image = CType(resources.GetObject("ToolStripButton7.Image"), System.Drawing.Image)
+        Me.ToolStripButton7.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton7.Text = "لیست بیمه"
+        '
+        'ToolStripButton2
+        '
+        Me.ToolStripButton2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton2.Image = CType(resources.GetObject("ToolStripButton2.Image"), System.Drawing.Image)
+        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton2.Text = "خلاصه دیسک"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'ToolStripButton14
+        '
+        Me.ToolStripButton14.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton14.Image = CType(resources.GetObject("ToolStripButton14.Image"), System.Drawing.Image)
+        Me.ToolStripButton14.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton14.Name = "ToolStripButton14"
+        Me.ToolStripButton14.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton14.Text = "فیلتر - F3"
+        Me.ToolStripButton14.Visible = False
+        '
+        'ToolStripButton8
+        '
+        Me.ToolStripButton8.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton8.Image = CType(resources.GetObject("ToolStripButton8.Image"), System.Drawing.Image)
+        Me.ToolStripButton8.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton8.Text = "حذف فیلتر - Alt+F3"
+        Me.ToolStripButton8.Visible = False
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        Me.ToolStripSeparator3.Visible = False
+        '
+        'ToolStripButton12
+        '
+        Me.ToolStripButton12.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton12.Image = CType(resources.GetObject("ToolStripButton12.Image"), System.Drawing.Image)
+        Me.ToolStripButton12.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton12.Name = "ToolStripButton12"
+        Me.ToolStripButton12.Size = New System.Drawing.Size(23, 22)
+        Me.ToolStripButton12.Text = "He&lpراهنما"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'LabelX17
+        '
+        Me.LabelX17.AutoSize = True
+        Me.LabelX17.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX17.Location = New System.Drawing.Point(372, 57)
+        Me.LabelX17.Name = "LabelX17"
+        Me.LabelX17.Size = New System.Drawing.Size(63, 15)
+        Me.LabelX17.TabIndex = 255
+        Me.LabelX17.Text = "سال محاسبه"
+        '
+        't1
+        '
+        Me.t1.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.t1.Border.Class = "TextBoxBorder"
+        Me.t1.Location = New System.Drawing.Point(279, 54)
+        Me.t1.MaxLength = 4
+        Me.t1.Name = "t1"
+        Me.t1.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.t1.ShortcutsEnabled = False
+        Me.t1.Size = New System.Drawing.Size(83, 20)
+        Me.t1.TabIndex = 256
+        Me.t1.TypeAll = fensaro.TypeAll.Tarikh
+        '
+        'LabelX18
+        '
+        Me.LabelX18.AutoSize = True
+        Me.LabelX18.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX18.Location = New System.Drawing.Point(372, 84)
+        Me.LabelX18.Name = "LabelX18"
+        Me.LabelX18.Size = New System.Drawing.Size(56, 15)
+        Me.LabelX18.TabIndex = 257
+        Me.LabelX18.Text = "ماه محاسبه"
+        '
+        'c1
+        '
+        Me.c1.BackColor = System.Drawing.Color.White
+        Me.c1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.c1.FormattingEnabled = True
+        Me.c1.Items.AddRange(New Object() {"فروردین ", "اردیبهشت", "خرداد ", "تیر", "مرداد", "شهریور", "مهر", "آبان ", "آذر", "دی ", "بهمن", "اسفند"})
+        Me.c1.Location = New System.Drawing.Point(279, 81)
+        Me.c1.Name = "c1"
+        Me.c1.Size = New System.Drawing.Size(83, 21)
+        Me.c1.TabIndex = 258
+        '
+        'PanelEx1
+        '
+        Me.PanelEx1.CanvasColor = System.Drawing.SystemColors.Control
+        Me.PanelEx1.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+        Me.PanelEx1.Controls.Add(Me.te2)
+        Me.PanelEx1.Controls.Add(Me.te1)
+        Me.PanelEx1.Controls.Add(Me.LabelX3)
+        Me.PanelEx1.Controls.Add(Me.CheckBox2)
+        Me.PanelEx1.Controls.Add(Me.CheckBox1)
+        Me.PanelEx1.Controls.Add(Me.Combobox_fensaro1)
+        Me.PanelEx1.Controls.Add(Me.LabelX2)
+        Me.PanelEx1.Controls.Add(Me.ChAll)
+        Me.PanelEx1.Controls.Add(Me.LDeh)
+        Me.PanelEx1.Controls.Add(Me.TDeh)
+        Me.PanelEx1.Controls.Add(Me.TextboxX_fensaroAll2)
+        Me.PanelEx1.Controls.Add(Me.TextboxX_fensaroAll1)
+        Me.PanelEx1.Controls.Add(Me.LabelX1)
+        Me.PanelEx1.Controls.Add(Me.PictureBox1)
+        Me.PanelEx1.Controls.Add(Me.c1)
+        Me.PanelEx1.Controls.Add(Me.LabelX18)
+        Me.PanelEx1.Controls.Add(Me.t1)
+        Me.PanelEx1.Controls.Add(Me.LabelX17)
+        Me.PanelEx1.Controls.Add(Me.BindingNavigator1)
+        Me.PanelEx1.Controls.Add(Me.TextboxX_fensaroAll3)
+        Me.PanelEx1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelEx1.Location = New System.Drawing.Point(0, 0)
+        Me.PanelEx1.Name = "PanelEx1"
+        Me.PanelEx1.Size = New System.Drawing.Size(538, 467)
+        Me.PanelEx1.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.PanelEx1.Style.BackColor1.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.PanelEx1.Style.BackColor2.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.PanelEx1.Style.Border = DevComponents.DotNetBar.eBorderType.SingleLine
+        Me.PanelEx1.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.PanelEx1.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.PanelEx1.Style.GradientAngle = 90
+        Me.PanelEx1.TabIndex = 0
+        '
+        'te2
+        '
+        Me.te2.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.te2.Border.Class = "TextBoxBorder"
+        Me.te2.Enabled = False
+        Me.te2.Location = New System.Drawing.Point(53, 29)
+        Me.te2.MaxLength = 10
+        Me.te2.Name = "te2"
+        Me.te2.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.te2.ShortcutsEnabled = False
+        Me.te2.Size = New System.Drawing.Size(227, 20)
+        Me.te2.TabIndex = 277
+        Me.te2.TypeAll = fensaro.TypeAll.Str
+        '
+        'te1
+        '
+        Me.te1.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.te1.Border.Class = "TextBoxBorder"
+        Me.te1.Location = New System.Drawing.Point(279, 29)
+        Me.te1.MaxLength = 3
+        Me.te1.Name = "te1"
+        Me.te1.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.te1.ShortcutsEnabled = False
+        Me.te1.Size = New System.Drawing.Size(83, 20)
+        Me.te1.TabIndex = 276
+        Me.te1.TypeAll = fensaro.TypeAll.Tarikh
+        Me.te1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty
+        Me.te1.WatermarkText = "انتخاب با F1"
+        '
+        'LabelX3
+        '
+        Me.LabelX3.AutoSize = True
+        Me.LabelX3.Location = New System.Drawing.Point(372, 30)
+        Me.LabelX3.Name = "LabelX3"
+        Me.LabelX3.Size = New System.Drawing.Size(59, 15)
+        Me.LabelX3.TabIndex = 275
+        Me.LabelX3.Text = "نوع استخدام"
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox2.ForeColor = System.Drawing.Color.SteelBlue
+        Me.CheckBox2.Location = New System.Drawing.Point(165, 132)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CheckBox2.Size = New System.Drawing.Size(86, 17)
+        Me.CheckBox2.TabIndex = 270
+        Me.CheckBox2.Text = "لیست معوقه"
+        Me.CheckBox2.UseVisualStyleBackColor = False
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox1.ForeColor = System.Drawing.Color.SteelBlue
+        Me.CheckBox1.Location = New System.Drawing.Point(53, 130)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CheckBox1.Size = New System.Drawing.Size(110, 17)
+        Me.CheckBox1.TabIndex = 269
+        Me.CheckBox1.Text = "لیست بدون معوقه"
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'Combobox_fensaro1
+        '
+        Me.Combobox_fensaro1.BackColor = System.Drawing.Color.White
+        Me.Combobox_fensaro1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Combobox_fensaro1.FormattingEnabled = True
+        Me.Combobox_fensaro1.Items.AddRange(New Object() {"کد کارگاه", "نام دهیاری"})
+        Me.Combobox_fensaro1.Location = New System.Drawing.Point(53, 54)
+        Me.Combobox_fensaro1.Name = "Combobox_fensaro1"
+        Me.Combobox_fensaro1.Size = New System.Drawing.Size(124, 21)
+        Me.Combobox_fensaro1.TabIndex = 268
+        Me.Combobox_fensaro1.Visible = False
+        '
+        'LabelX2
+        '
+        Me.LabelX2.AutoSize = True
+        Me.LabelX2.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX2.Location = New System.Drawing.Point(183, 57)
+        Me.LabelX2.Name = "LabelX2"
+        Me.LabelX2.Size = New System.Drawing.Size(94, 15)
+        Me.LabelX2.TabIndex = 267
+        Me.LabelX2.Text = "ایجاد پوشه بر اساس"
+        Me.LabelX2.Visible = False
+        '
+        'ChAll
+        '
+        Me.ChAll.AutoSize = True
+        Me.ChAll.BackColor = System.Drawing.Color.Transparent
+        Me.ChAll.ForeColor = System.Drawing.Color.SteelBlue
+        Me.ChAll.Location = New System.Drawing.Point(53, 83)
+        Me.ChAll.Name = "ChAll"
+        Me.ChAll.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ChAll.Size = New System.Drawing.Size(138, 17)
+        Me.ChAll.TabIndex = 266
+        Me.ChAll.Text = "اعمال در کلیه دهیاری ها"
+        Me.ChAll.UseVisualStyleBackColor = False
+        '
+        'LDeh
+        '
+        Me.LDeh.AutoSize = True
+        Me.LDeh.BackColor = System.Drawing.Color.Transparent
+        Me.LDeh.Location = New System.Drawing.Point(442, 5)
+        Me.LDeh.Name = "LDeh"
+        Me.LDeh.Size = New System.Drawing.Size(35, 15)
+        Me.LDeh.TabIndex = 265
+        Me.LDeh.Text = "دهیاری"
+        '
+        'TDeh
+        '
+        Me.TDeh.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.TDeh.Border.Class = "TextBoxBorder"
+        Me.TDeh.Location = New System.Drawing.Point(136, 3)
+        Me.TDeh.MaxLength = 200
+        Me.TDeh.Name = "TDeh"
+        Me.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.TDeh.ReadOnly = True
+        Me.TDeh.ShortcutsEnabled = False
+        Me.TDeh.Size = New System.Drawing.Size(302, 20)
+        Me.TDeh.TabIndex = 264
+        Me.TDeh.TypeAll = fensaro.TypeAll.Str
+        Me.TDeh.WatermarkText = "انتخاب با F1"
+        '
+        'TextboxX_fensaroAll2
+        '
+        Me.TextboxX_fensaroAll2.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.TextboxX_fensaroAll2.Border.Class = "TextBoxBorder"
+        Me.TextboxX_fensaroAll2.Enabled = False
+        Me.TextboxX_fensaroAll2.Location = New System.Drawing.Point(53, 108)
+        Me.TextboxX_fensaroAll2.MaxLength = 4
+        Me.TextboxX_fensaroAll2.Name = "TextboxX_fensaroAll2"
+        Me.TextboxX_fensaroAll2.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.TextboxX_fensaroAll2.ShortcutsEnabled = False
+        Me.TextboxX_fensaroAll2.Size = New System.Drawing.Size(227, 20)
+        Me.TextboxX_fensaroAll2.TabIndex = 262
+        Me.TextboxX_fensaroAll2.TypeAll = fensaro.TypeAll.Tarikh
+        '
+        'TextboxX_fensaroAll1
+        '
+        Me.TextboxX_fensaroAll1.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.TextboxX_fensaroAll1.Border.Class = "TextBoxBorder"
+        Me.TextboxX_fensaroAll1.Location = New System.Drawing.Point(279, 108)
+        Me.TextboxX_fensaroAll1.MaxLength = 4
+        Me.TextboxX_fensaroAll1.Name = "TextboxX_fensaroAll1"
+        Me.TextboxX_fensaroAll1.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.TextboxX_fensaroAll1.ReadOnly = True
+        Me.TextboxX_fensaroAll1.ShortcutsEnabled = False
+        Me.TextboxX_fensaroAll1.Size = New System.Drawing.Size(83, 20)
+        Me.TextboxX_fensaroAll1.TabIndex = 261
+        Me.TextboxX_fensaroAll1.TypeAll = fensaro.TypeAll.StrAdad
+        Me.TextboxX_fensaroAll1.WatermarkText = "انتخاب با F1"
+        '
+        'LabelX1
+        '
+        Me.LabelX1.AutoSize = True
+        Me.LabelX1.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX1.Location = New System.Drawing.Point(372, 109)
+        Me.LabelX1.Name = "LabelX1"
+        Me.LabelX1.Size = New System.Drawing.Size(28, 15)
+        Me.LabelX1.TabIndex = 260
+        Me.LabelX1.Text = "کارگاه"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(48, 153)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(367, 239)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox1.TabIndex = 259
+        Me.PictureBox1.TabStop = False
+        '
+        'TextboxX_fensaroAll3
+        '
+        Me.TextboxX_fensaroAll3.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.TextboxX_fensaroAll3.Border.Class = "TextBoxBorder"
+        Me.TextboxX_fensaroAll3.Location = New System.Drawing.Point(201, 196)
+        Me.TextboxX_fensaroAll3.MaxLength = 4
+        Me.TextboxX_fensaroAll3.Name = "TextboxX_fensaroAll3"
+        Me.TextboxX_fensaroAll3.NoeEjbariAll = fensaro.NoeEjbariAll.None
+        Me.TextboxX_fensaroAll3.ShortcutsEnabled = False
+        Me.TextboxX_fensaroAll3.Size = New System.Drawing.Size(83, 20)
+        Me.TextboxX_fensaroAll3.TabIndex = 263
+        Me.TextboxX_fensaroAll3.TypeAll = fensaro.TypeAll.Tarikh
+        '
+        'OfficeFormAdorner1
+        '
+        Me.OfficeFormAdorner1.Form = Me
+        Me.OfficeFormAdorner1.Office2007ColorScheme = Janus.Windows.Ribbon.Office2007ColorScheme.Custom
+        Me.OfficeFormAdorner1.Office2007CustomColor = System.Drawing.Color.Transparent
+        Me.OfficeFormAdorner1.TitleBarFont = New System.Drawing.Font("Tahoma", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        '
+        'G_Frm_M_ListBime2
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(538, 467)
+        Me.Controls.Add(Me.PanelEx1)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.0!)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "G_Frm_M_ListBime2"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "                                         لیست بیمه و دیسکت"
+        CType(Me.BindingNavigator1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BindingNavigator1.ResumeLayout(False)
+        Me.BindingNavigator1.PerformLayout()
+        Me.PanelEx1.ResumeLayout(False)
+        Me.PanelEx1.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.OfficeFormAdorner1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

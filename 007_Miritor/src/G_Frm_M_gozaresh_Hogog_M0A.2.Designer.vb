@@ -1,0 +1,49 @@
+Partial Class G_Frm_M_gozaresh_Hogog_M0A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents editToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents نحوهمحاسبهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents فرمت1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents فرمت2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton2 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents فرمت1ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents فرمت2ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents یکپرسنلToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton3 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents چاپخالیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پایانکارفردیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents چاپپایانکارکلیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تعرفهانجامکارToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents پایانکارToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents فوقالعادهکاراییToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents چاپلستمابهالتفاوتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents همهپرسنلبدوناضافهکاریToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents تسهیمبههمهدهیاریهاToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,75 @@
+Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
+     
+        ' Rows 0 and the last row are never printed, so at least three rows are needed for any
+        ' slip. For example, 5 rows print rows 1 to 3.
+        If DataGridView1.Rows.Count > 2 Then
+            Try
+                ' Empties the table first so that repeated clicks do not add to slips from an
+                ' earlier print.
+                dshame.Tables("fish_hogog").Rows.Clear()
+                For i As Integer = 1 To DataGridView1.Rows.Count - 2
+                    print_fishHame(i, "hame", True)
+                Next i
+             
+                Dim r As New rep_fish_hogogHame
+                rep_set.seting(r)
+                r.SetDataSource(dshame)
+                r.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+                ' SelectedIndex is zero-based, so index 0 gives month "1".
+                r.SetParameterValue("mah", Trim(DateFunction.set_name_mah(CStr(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1))))
+                r.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+                ' When NoeMali is 3, the village council name is printed instead of the
+                ' organisation name.
+                If set_narmafzar.NoeMali = 3 Then
+                    r.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+                Else
+                    r.SetParameterValue("shercat", Trim(set_data.name_shercat))
+                End If
+                ' When checked, the print date is left blank.
+                If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
+                    r.SetParameterValue("tarikh", "")
+                Else
+                    r.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+                End If
+
+                r.SetParameterValue("mablag_pardakhty", 0)
+                Dim hesabBank As String = ""
+                Dim mb As String = ""
+                ' If the conversion throws, the amount in words stays empty and printing goes on.
+                Try
+                    mb = DateFunction.tabdel_harf(0)
+                Catch ex As Exception
+                End Try
+                r.SetParameterValue("mablag_pardakhty_ba_horof", mb)
+                r.SetParameterValue("sharh", "مبلغ " & mb & " حقوق مزایای ماه " & DateFunction.set_name_mah(CStr(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1)) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & hesabBank & " واریز شد")
+                r.SetParameterValue("code_p", "")
+                r.SetParameterValue("name_p", "")
+                If G_Frm_M_gozaresh_Hogog01a.CheckBx1.Checked = True Then
+                    r.SetParameterValue("NoeNarafzar", "3")
+                Else
+                    r.SetParameterValue("NoeNarafzar", "1")
+                End If
+                ' Only index 2 gives the deferred-salary title.
+                If G_Frm_M_gozaresh_Hogog01a.C2.SelectedIndex = 2 Then
+                    r.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
+                Else
+                    r.SetParameterValue("Noe", "فیش حقوق ماه")
+                End If
+
+                Try
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = r
+                    Form_gozaresh.ShowDialog()
+                Catch ex As Exception
+                End Try
+
+
+            Catch ex As Exception
+            End Try
+
+        End If
+
+    End Sub
+End Class

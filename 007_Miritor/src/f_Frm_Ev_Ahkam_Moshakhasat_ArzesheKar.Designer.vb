@@ -1,0 +1,56 @@
+Partial Class F_Frm_Ev_Ahkam_Moshakhasat
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupPanel6 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t15 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t16 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents c1 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents tt6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t10 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents t22 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents tt4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t12 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t14 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+End Class
