@@ -109,7 +109,7 @@ namespace UpdateFensaroExtract
                     if (decrypText != "" && decrypText != null)
                     {
                         DataTable dt2 = new DataTable();
-                        System.Data.SqlClient.SqlConnection My_Connection2 = new System.Data.SqlClient.SqlConnection("server=203.0.113.10 ; database=FENSARO_Dabirkhane ;user id =FensaroAll ; password=<password> ");
+                        System.Data.SqlClient.SqlConnection My_Connection2 = new System.Data.SqlClient.SqlConnection("server=" + Properties.Settings.Default.VendorServer + " ; database=FENSARO_Dabirkhane ;user id =FensaroAll ; password=<password> ");
                         try { My_Connection2.Open(); } catch { }
                         System.Data.SqlClient.SqlDataAdapter da2 = new System.Data.SqlClient.SqlDataAdapter("select Version from Table_Version  ", My_Connection2);
                         da2.Fill(dt2);

@@ -12,5 +12,14 @@ namespace UpdateFensaroExtract.Properties {
                 return defaultInstance;
             }
         }
+
+        /// <summary>The vendor server that records each update.</summary>
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("127.0.0.1")]
+        public string VendorServer {
+            get {
+                return ((string)(this["VendorServer"]));
+            }
+        }
     }
 }

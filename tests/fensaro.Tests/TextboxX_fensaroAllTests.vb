@@ -1,0 +1,75 @@
+Imports fensaro
+
+' The text box's rules, driven through the events its own code handles.
+Public Class TextboxX_fensaroAllTests
+
+    Private Class Box
+        Inherits TextboxX_fensaroAll
+        Public Function PressKeeps(ByVal c As Char) As Boolean
+            Dim e As New KeyPressEventArgs(c)
+            OnKeyPress(e)
+            Return e.KeyChar = c
+        End Function
+        Public Sub DoEnter()
+            OnEnter(EventArgs.Empty)
+        End Sub
+        Public Sub DoLeave()
+            OnLeave(EventArgs.Empty)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub RequiredFieldIsShadedWhileBlank()
+        Dim t As New Box With {.NoeEjbariAll = NoeEjbariAll.Ejbari}
+        t.Text = "x"
+        Assert.Equal(Color.White, t.BackColor)
+        t.Text = "  "
+        Assert.Equal(Color.LemonChiffon, t.BackColor)
+        Dim optional_ As New Box With {.NoeEjbariAll = NoeEjbariAll.GerEjbari}
+        optional_.Text = ""
+        Assert.Equal(Color.White, optional_.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub SeparatorsGroupDigitsAndKeepTheNumberInTag()
+        Dim t As New Box With {.TypeAll = TypeAll.separators}
+        t.Text = "1234567"
+        Assert.Equal("1,234,567", t.Text)
+        Assert.Equal(1234567.0, CDbl(t.Tag))
+        t.Text = "1,234,5678"
+        Assert.Equal("12,345,678", t.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ShamsiDateIsShapedAndAnImpossibleOneClearedOnLeave()
+        Dim t As New Box With {.TypeAll = TypeAll.shamsi_date}
+        t.DoEnter()
+        Assert.Equal(10, t.MaxLength)
+        t.Text = "14020115"
+        Assert.Equal("1402/01/15", t.Text)
+        t.Text = "14021340"
+        Assert.Equal("1402/13/40", t.Text)
+        t.DoLeave()
+        Assert.Equal("", t.Text)
+        t.Text = "1403/12/30"
+        t.DoLeave()
+        Assert.Equal("1403/12/30", t.Text)
+        t.Text = "1403/12/30"
+        t.DoLeave()
+        Assert.Equal("1403/12/30", t.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NumericTypesAcceptOnlyDigits()
+        Dim t As New Box With {.TypeAll = TypeAll.Numeric}
+        Assert.False(t.PressKeeps("a"c))
+        Assert.False(t.PressKeeps("0"c))
+        Assert.True(t.PressKeeps("5"c))
+        Assert.True(t.PressKeeps(ChrW(8)))
+        Dim z As New Box With {.TypeAll = TypeAll.NumericBaSefr}
+        Assert.True(z.PressKeeps("0"c))
+        Dim p As New Box With {.TypeAll = TypeAll.Normal_Persian}
+        Assert.True(p.PressKeeps("a"c))
+    End Sub
+
+End Class
