@@ -51,7 +51,7 @@ namespace Microsoft.Office.Interop.Excel
 
         private bool visible;
 
-        /// <summary>Showing Excel hands the open workbooks to the user: each is written under excel/.</summary>
+        /// <summary>Showing Excel hands the open workbooks to the user: each is written, as it stands, under excel/.</summary>
         public bool Visible
         {
             get { return visible; }
@@ -62,8 +62,7 @@ namespace Microsoft.Office.Interop.Excel
                 string dir = Path.Combine(Environment.CurrentDirectory, "excel");
                 Directory.CreateDirectory(dir);
                 foreach (Workbook b in Workbooks)
-                    if (string.IsNullOrEmpty(b.FullName) || b.FromTemplate)
-                        b.SaveAs(Path.Combine(dir, b.Name + "-" + DateTime.Now.ToString("yyyyMMdd-HHmmss-fff") + b.DefaultExtension));
+                    b.SaveAs(Path.Combine(dir, b.Name + "-" + DateTime.Now.ToString("yyyyMMdd-HHmmss-fff") + b.DefaultExtension));
             }
         }
 
