@@ -22,6 +22,7 @@ namespace CrystalDecisions.Windows.Forms
             labels.Height = 120;
             labels.View = View.Details;
             labels.FullRowSelect = true;
+            labels.HeaderStyle = ColumnHeaderStyle.None;
             labels.RightToLeft = RightToLeft.Yes;
             labels.RightToLeftLayout = true;
             labels.Columns.Add("", 200);
