@@ -183,6 +183,8 @@ namespace Microsoft.Office.Interop.Excel
             bool old = ext == ".xls" || ext == ".xlt";
             IWorkbook book = source != null && (source is HSSFWorkbook) == old ? source : (old ? (IWorkbook)new HSSFWorkbook() : new XSSFWorkbook());
             foreach (Worksheet s in Sheets) s.WriteTo(book);
+            var xssf = book as XSSFWorkbook;
+            if (xssf != null) xssf.WorkbookType = XSSFWorkbookType.XLSX;
             using (var fs = new FileStream(path, FileMode.Create, FileAccess.Write))
                 book.Write(fs);
             source = book is HSSFWorkbook ? book : null;
