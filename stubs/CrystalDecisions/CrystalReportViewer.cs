@@ -75,6 +75,13 @@ namespace CrystalDecisions.Windows.Forms
             ShowReport(reportSource as ReportDocument);
         }
 
+        /// <summary>Values set on the report after it was given are shown once the viewer appears.</summary>
+        protected override void OnVisibleChanged(EventArgs e)
+        {
+            base.OnVisibleChanged(e);
+            if (Visible) ShowReport(reportSource as ReportDocument);
+        }
+
         private void ShowReport(ReportDocument doc)
         {
             labels.Items.Clear();
