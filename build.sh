@@ -38,10 +38,18 @@ cp -f 001_Fensaro/src/setting.ini bin/
 [ $fail = 0 ] || { echo "BUILD FAILED"; exit 1; }
 [ "${1:-}" = build ] && exit 0
 
-# Tests: under Mono, with a virtual display for the forms.
+# Tests: under Mono, with a virtual display for the forms; the SQL Server stand-in, where it is
+# built, serves the databases.
 export MONO_IOMAP=all
+passed=0; failed=0
 for t in tests/*/*.??proj; do
   [ -e "$t" ] || continue
-  xvfb-run -a dotnet test -nologo "$t" || fail=1
+  xvfb-run -a dotnet test -nologo "$t" 2>&1 | tee obj/test.log || fail=1
+  line=$(grep -E "(Passed|Failed)! +- Failed: +[0-9]+, Passed: +[0-9]+" obj/test.log | tail -1)
+  if [ -z "$line" ]; then fail=1; continue; fi
+  failed=$((failed + $(echo "$line" | sed -E 's/.*Failed: +([0-9]+),.*/\1/')))
+  passed=$((passed + $(echo "$line" | sed -E 's/.*Passed: +([0-9]+),.*/\1/')))
 done
+echo "$passed passed, $failed failed"
+[ $failed = 0 ] || fail=1
 exit $fail
