@@ -213,7 +213,7 @@ namespace DevComponents.DotNetBar
                 foreach (var i in expanded.SubItems)
                 {
                     if (!i.Visible) continue;
-                    var b = new Button { Text = i.Text, Image = i.Image, FlatStyle = FlatStyle.Flat, RightToLeft = RightToLeft, Tag = i };
+                    var b = new Button { Text = i.Text, Image = i.Image, FlatStyle = FlatStyle.Flat, RightToLeft = RightToLeft, Tag = i, Enabled = i.Enabled };
                     var bi = i as ButtonItem;
                     b.TextImageRelation = bi != null && bi.ImagePosition == eImagePosition.Top ? TextImageRelation.ImageAboveText
                                         : bi != null && bi.ImagePosition == eImagePosition.Right ? TextImageRelation.TextBeforeImage : TextImageRelation.ImageBeforeText;
@@ -272,6 +272,8 @@ namespace DevComponents.DotNetBar
         public Image Image { get; set; }
         public Image ImageLarge { get; set; }
         public string TooltipText { get; set; } = "";
+        public bool Visible { get; set; } = true;
+        public bool Enabled { get; set; } = true;
         public event ClickEventHandler Click;
         internal void RaiseClick(MouseButtons b) => Click?.Invoke(this, new ClickEventArgs(Name, b, eEventSource.Mouse));
     }
@@ -328,7 +330,7 @@ namespace DevComponents.DotNetBar
             var t = Current;
             if (t == null) return;
             for (int i = 0; i < t.Buttons.Count; i++)
-                if (t.Buttons[i].Image != null) e.Graphics.DrawImage(t.Buttons[i].Image, ButtonRect(i, t.Buttons.Count));
+                if (t.Buttons[i].Image != null && t.Buttons[i].Visible) e.Graphics.DrawImage(t.Buttons[i].Image, ButtonRect(i, t.Buttons.Count));
         }
 
         protected override void OnMouseClick(MouseEventArgs e)
@@ -337,7 +339,7 @@ namespace DevComponents.DotNetBar
             var t = Current;
             if (t == null) return;
             for (int i = 0; i < t.Buttons.Count; i++)
-                if (ButtonRect(i, t.Buttons.Count).Contains(e.Location)) { t.Buttons[i].RaiseClick(e.Button); break; }
+                if (t.Buttons[i].Visible && t.Buttons[i].Enabled && ButtonRect(i, t.Buttons.Count).Contains(e.Location)) { t.Buttons[i].RaiseClick(e.Button); break; }
         }
     }
 

@@ -26,7 +26,7 @@ namespace DevComponents.DotNetBar
     public class BaseItem : Component
     {
         string text = "";
-        bool visible = true;
+        bool visible = true, enabled = true;
         Image image;
         internal Action HostChanged;
         public BaseItem() { SubItems = new SubItemsCollection(this); }
@@ -38,6 +38,7 @@ namespace DevComponents.DotNetBar
         public string Text { get => text; set { text = value ?? ""; NotifyChanged(); } }
         public bool Visible { get => visible; set { visible = value; NotifyChanged(); } }
         public Image Image { get => image; set { image = value; NotifyChanged(); } }
+        public bool Enabled { get => enabled; set { enabled = value; NotifyChanged(); } }
         public event EventHandler Click;
         /// <summary>Raises Click, as a host control does when the item is clicked.</summary>
         public void RaiseClick() { OnClick(EventArgs.Empty); }
