@@ -164,6 +164,7 @@ namespace Janus.Windows.GridEX
                 if (caption == null) Shown.HeaderText = dataMember;
                 if (string.IsNullOrEmpty(key)) Shown.Name = dataMember;
                 grid.ColumnDefined();
+                grid.ApplyVisible(this);
             }
         }
 
