@@ -11,8 +11,9 @@ ROOT=$(pwd)
 PASS1="004_fensaro/src/fensaro.vbproj
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
 009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj"
-# Pass 2: full builds, against the others' reference assemblies, into bin/.
-PASS2="$PASS1"
+# Pass 2: full builds, against the others' reference assemblies, into bin/; with the stand-ins.
+PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
+$PASS1"
 
 B="dotnet build -nologo -v:q -clp:ErrorsOnly -p:WarningLevel=0"
 fail=0
