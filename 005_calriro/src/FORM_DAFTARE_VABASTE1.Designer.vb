@@ -733,4 +733,13 @@ Partial Class Form_Daftare_Vabaste1
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ComboBox7 As System.Windows.Forms.ComboBox
+    Friend WithEvents ch3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ch1 As System.Windows.Forms.CheckBox
 End Class

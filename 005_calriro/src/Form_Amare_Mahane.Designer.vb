@@ -479,4 +479,5 @@ Partial Class Form_Amare_Mahane
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
 End Class

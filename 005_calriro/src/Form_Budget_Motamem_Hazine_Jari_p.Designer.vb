@@ -1050,4 +1050,5 @@ Partial Class Form_Budget_Motamem_Hazine_Jari_p
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -6,7 +6,6 @@ Imports System.Data.SqlClient
 Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
     Inherits System.Windows.Forms.Form
 
-    Dim code_sal_magabl As Integer
 
 
     ''' <summary>

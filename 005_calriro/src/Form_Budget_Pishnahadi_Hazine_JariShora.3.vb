@@ -195,7 +195,6 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora
 
     End Sub
 
-    Private code_sal_magabl As Integer
 
     Private Sub Form_Budget_Pishnahadi_hazinejari_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The edit lock is released only while flag is False. It is matched on form name, user,

@@ -1911,4 +1911,5 @@ Partial Class Form_Budget_Pishnahadi_Hazine_Omrani1
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -455,4 +455,5 @@ Partial Class Form_Budget_Tafrig
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

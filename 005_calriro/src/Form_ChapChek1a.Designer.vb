@@ -784,4 +784,51 @@ Partial Class Form_ChapChek1a
         Me.PerformLayout()
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents MaskedTextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskedTextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents GroupPanel6 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents GroupPanel5 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents ListViewEx2 As DevComponents.DotNetBar.Controls.ListViewEx
+    Friend WithEvents CheckBoxX5 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents CheckBoxX3 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents چاپعمودیفرمتجدیدToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents چاپعمودیفرمتجدید2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents چاپعمودیفرمتجدید3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents چاپعمودیفرمتجدید4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBoxX9 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX8 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX7 As calriro.chekadTexbox.TextboxX_chekad
 End Class

@@ -1329,4 +1329,32 @@ Partial Class Form_Ep_Taviz_Cod_V2
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents TextboxX_chekadAll44 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll45 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll46 As fensaro.TextboxX_chekadAll
+    Friend WithEvents n9 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents n10 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TabItem7 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabItem6 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents BindingNavigator2 As System.Windows.Forms.BindingNavigator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents TA4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TA2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX5 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX6 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TabItem9 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem8 As DevComponents.DotNetBar.TabItem
 End Class

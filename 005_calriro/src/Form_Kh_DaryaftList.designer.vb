@@ -537,4 +537,5 @@ Partial Class Form_Kh_DaryaftList
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

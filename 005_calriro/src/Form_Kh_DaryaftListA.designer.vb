@@ -543,4 +543,5 @@ Partial Class Form_Kh_DaryaftListA
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

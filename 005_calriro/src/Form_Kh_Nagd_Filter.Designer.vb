@@ -997,4 +997,13 @@ Partial Class Form_Kh_Nagd_Filter
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t31 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t33 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t30 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t32 As DevComponents.DotNetBar.Controls.TextBoxX
 End Class

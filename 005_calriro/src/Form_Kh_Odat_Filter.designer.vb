@@ -1016,4 +1016,13 @@ Partial Class Form_Kh_Odat_Filter
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t31 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t33 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t30 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents t32 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents c2 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
 End Class

@@ -577,4 +577,5 @@ Partial Class Form_MororHesab1
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -191,14 +191,6 @@ Partial Public Class Form_Tarif_Deh
         End If
     End Sub
 
-    ''' <summary>
-    ''' Doubles single quotes so a value stays inside its '...' literal. For example, a'b becomes
-    ''' a''b.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
-
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
 
         Try

@@ -659,4 +659,5 @@ Partial Class Form_entakhab_hasab_daramad1
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -670,4 +670,5 @@ Partial Class Form_entakhab_hasab_daryaft1
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -482,13 +482,4 @@ Partial Public Class Form_sabt_sanada
 
     End Function
 
-    Private Function FillByCodeS(ByVal sql As String, ByVal codeS As String) As DataTable
-        Dim adapter As New SqlDataAdapter()
-        adapter.SelectCommand = New SqlCommand(sql, ClsFunction.setcon())
-        adapter.SelectCommand.CommandType = CommandType.Text
-        adapter.SelectCommand.Parameters.AddWithValue("@code_s", codeS)
-        Dim table As New DataTable
-        adapter.Fill(table)
-        Return table
-    End Function
 End Class

@@ -612,4 +612,5 @@ Partial Class Form_sanad_aftatahe
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -4,15 +4,6 @@ Partial Public Class Form_sanad_ha1Del
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Trims the value and doubles every single quote so it stays inside a '...' SQL literal; for
-    ''' example, a'b becomes a''b. The value must not be Nothing, because calling ToString on
-    ''' Nothing throws.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As Object) As String
-        Return Trim(value.ToString()).Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Builds the expense voucher for the document numbered in TextBox1 from the rows of
     ''' DataGridView1. ChapMostagim True sends it straight to the printer; False opens the preview
     ''' dialog. Up to four paying rows fill numbered slots. Slot 1 uses r, blab, sh5, shh5, adres5.

@@ -3,7 +3,6 @@ Option Compare Text
 Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
-    Private nomayeshmab As Boolean
 
 
     Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click

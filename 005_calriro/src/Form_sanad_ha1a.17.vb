@@ -4,7 +4,6 @@ Imports System.Data.OleDb
 Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
-    Public Creator As String
 
     ''' <summary>
     ''' Reads Sheet1 of the chosen file and, for each entity found in it, writes one voucher header

@@ -3,7 +3,6 @@ Option Compare Text
 Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
-    Public j As Integer
 
     Friend WithEvents TextboxX_chekad1 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents TextboxX_chekad2 As calriro.chekadTexbox.TextboxX_chekad

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
-    Public noe As Integer
 
     Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
 

@@ -955,4 +955,20 @@ Partial Class Form_search_sanad
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents t4 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t6 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t5 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX4 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents TextBoxX2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX1 As calriro.fensaroTexbox.TextboxX_fensaro
 End Class

@@ -1156,4 +1156,5 @@ Partial Class Form_search_sanad_kol
 
     End Sub
 
+    Private components As System.ComponentModel.IContainer
 End Class

@@ -249,16 +249,4 @@ Partial Public Class Form_soratvazyat
         My.Forms.Form_gozaresh.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' Appending "" turns a Nothing value into an empty string, so every parameter is sent as text
-    ''' and never as Nothing.
-    ''' </summary>
-    Private Sub AddSoratParameters(ByVal cmd As SqlClient.SqlCommand)
-        cmd.Parameters.AddWithValue("@salmali", set_data.id_salmali & "")
-        cmd.Parameters.AddWithValue("@code_a", set_data.code_a & "")
-        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh & "")
-        cmd.Parameters.AddWithValue("@code_b", set_data.code_b & "")
-        cmd.Parameters.AddWithValue("@code_da", set_data.code_da & "")
-        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy & "")
-    End Sub
 End Class

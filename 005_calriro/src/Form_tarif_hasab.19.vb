@@ -8,7 +8,6 @@ Imports DevComponents.DotNetBar
 Partial Public Class Form_tarif_hasab
     Inherits System.Windows.Forms.Form
 
-    Public dtُُSal As DataTable
 
     Friend WithEvents TextboxX_chekad1 As chekadTexbox.TextboxX_chekad
 
