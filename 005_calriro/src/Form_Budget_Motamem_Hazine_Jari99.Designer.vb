@@ -1010,4 +1010,9 @@ Partial Class Form_Budget_Motamem_Hazine_Jari99
         Me.ResumeLayout(False)
 
     End Sub
+    Private DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
 End Class

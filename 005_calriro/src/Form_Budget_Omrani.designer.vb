@@ -910,4 +910,9 @@ Partial Class Form_Budget_Omrani
         Me.ResumeLayout(False)
 
     End Sub
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -1189,4 +1189,18 @@ Partial Class Form_Budget_Pishnahadi_Daramad99
         Me.ResumeLayout(False)
 
     End Sub
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle32 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle30 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle31 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle33 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -1223,4 +1223,12 @@ Partial Class Form_Budget_Pishnahadi_Hazine_Jari99
         Me.ResumeLayout(False)
 
     End Sub
+    Private DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle
 End Class

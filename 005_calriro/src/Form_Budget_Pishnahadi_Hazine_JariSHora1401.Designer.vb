@@ -1018,4 +1018,9 @@ Partial Class Form_Budget_Pishnahadi_Hazine_JariShora1401
         Me.ResumeLayout(False)
 
     End Sub
+    Private DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle
 End Class

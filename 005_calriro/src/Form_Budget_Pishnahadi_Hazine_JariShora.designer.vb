@@ -1055,4 +1055,9 @@ Partial Class Form_Budget_Pishnahadi_Hazine_JariShora
 
     End Sub
 
+    Private DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -1357,4 +1357,5 @@ Partial Class Form_Ep_Taviz_Cod_V2
     Friend WithEvents TabItem9 As DevComponents.DotNetBar.TabItem
     Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents TabItem8 As DevComponents.DotNetBar.TabItem
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
 End Class

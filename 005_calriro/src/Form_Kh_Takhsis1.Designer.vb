@@ -946,4 +946,11 @@ Partial Class Form_Kh_Takhsis1
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle
 End Class

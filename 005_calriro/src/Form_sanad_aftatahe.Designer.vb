@@ -613,4 +613,6 @@ Partial Class Form_sanad_aftatahe
 
     End Sub
     Private components As System.ComponentModel.IContainer
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle
 End Class

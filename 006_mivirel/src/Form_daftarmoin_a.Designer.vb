@@ -678,4 +678,6 @@ Partial Class Form_daftarmoin_a
     Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Private DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -154,4 +154,5 @@ Partial Class Form_entakhab_anbar_a1
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Private DataGridViewCellStyle53 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -140,4 +140,5 @@ Partial Class Form_entakhab_bank_a
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
+    Private DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
 End Class

@@ -285,4 +285,5 @@ Partial Class Form_entakhab_gabz_magdari1
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
 End Class
