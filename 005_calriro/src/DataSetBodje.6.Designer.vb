@@ -906,7 +906,7 @@ Partial Public Class DataSetBodje
         Public Event budje_pishnahadi_hazineomraniRowDeleted As budje_pishnahadi_hazineomraniRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Sub Addbudje_pishnahadi_hazineomraniRow(ByVal row As budje_pishnahadi_hazineomraniRow)
+        Public Overloads Sub Addbudje_pishnahadi_hazineomraniRow(ByVal row As budje_pishnahadi_hazineomraniRow)
             Me.Rows.Add(row)
         End Sub
         

@@ -72,7 +72,7 @@ Partial Public Class Form_Kh_Nagd
                     ' For a date in yyyy/mm/dd form, Mid(t2, 6, 2) gives the month digits, which
                     ' set_name_mah turns into a name, and Mid(t2, 1, 4) gives the year.
                     If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                        moa = ClsFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                        moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                     Else
                         moa = Trim(TMah.Text) & " سال " & TSal.Text
                     End If
@@ -114,7 +114,7 @@ Partial Public Class Form_Kh_Nagd
                 Try
                     Dim moa As String
                     If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                        moa = ClsFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                        moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                     Else
                         moa = Trim(TMah.Text) & " سال " & TSal.Text
                     End If
@@ -163,7 +163,7 @@ Partial Public Class Form_Kh_Nagd
             Try
                 Dim moa As String
                 If Trim(TSal.Text) = "" Or Trim(TMah.Text) = "" Then
-                    moa = ClsFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
+                    moa = DateFunction.set_name_mah(Val(Mid(t2.Text, 6, 2))) + " ماه سال " & Mid(t2.Text, 1, 4)
                 Else
                     moa = Trim(TMah.Text) & " سال " & TSal.Text
                 End If
