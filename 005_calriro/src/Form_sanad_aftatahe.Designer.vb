@@ -612,4 +612,7 @@ Partial Class Form_sanad_aftatahe
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Private DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle
+    Private DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle
 End Class
