@@ -108,5 +108,21 @@ namespace DevComponents.DotNetBar
             if (!BackgroundStyle.BackColor.IsEmpty)
                 using (var b = new SolidBrush(BackgroundStyle.BackColor)) e.Graphics.FillRectangle(b, ClientRectangle);
         }
+
+        static readonly System.Text.RegularExpressions.Regex markup = new System.Text.RegularExpressions.Regex("</?(b|i|u|font|br)\\b[^>]*>", System.Text.RegularExpressions.RegexOptions.IgnoreCase);
+
+        /// <summary>Text with DotNetBar markup tags (&lt;b&gt;, &lt;font&gt;, ...) is shown without the tags.</summary>
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            if (!markup.IsMatch(Text)) { base.OnPaint(e); return; }
+            string plain = markup.Replace(Text, "");
+            var flags = TextFormatFlags.WordBreak | TextFormatFlags.NoPrefix;
+            flags |= textAlignment == StringAlignment.Center ? TextFormatFlags.HorizontalCenter : textAlignment == StringAlignment.Far ? TextFormatFlags.Right : TextFormatFlags.Left;
+            flags |= textLineAlignment == StringAlignment.Center ? TextFormatFlags.VerticalCenter : textLineAlignment == StringAlignment.Far ? TextFormatFlags.Bottom : TextFormatFlags.Top;
+            if (RightToLeft == RightToLeft.Yes) flags |= TextFormatFlags.RightToLeft;
+            bool bold = Text.IndexOf("<b>", System.StringComparison.OrdinalIgnoreCase) >= 0;
+            using (var f = bold ? new Font(Font, FontStyle.Bold) : null)
+                TextRenderer.DrawText(e.Graphics, plain, f ?? Font, ClientRectangle, Enabled ? ForeColor : SystemColors.GrayText, flags);
+        }
     }
 }
