@@ -200,7 +200,7 @@ namespace Janus.Windows.Ribbon
                 row.Dock = DockStyle.Fill;
                 row.WrapContents = false;
                 row.AutoScroll = true;
-                row.FlowDirection = RightToLeft == RightToLeft.Yes ? FlowDirection.RightToLeft : FlowDirection.LeftToRight;
+                row.FlowDirection = FlowDirection.LeftToRight;
                 foreach (RibbonGroup group in tab.Groups)
                 {
                     group.Changed -= TabChanged;
@@ -219,13 +219,11 @@ namespace Janus.Windows.Ribbon
         {
             GroupBox box = new GroupBox();
             box.Text = group.Text;
-            box.AutoSize = true;
-            box.AutoSizeMode = AutoSizeMode.GrowAndShrink;
             FlowLayoutPanel buttons = new FlowLayoutPanel();
-            buttons.Dock = DockStyle.Fill;
+            buttons.Location = new Point(3, 18);
             buttons.AutoSize = true;
             buttons.WrapContents = false;
-            buttons.FlowDirection = RightToLeft == RightToLeft.Yes ? FlowDirection.RightToLeft : FlowDirection.LeftToRight;
+            buttons.FlowDirection = FlowDirection.LeftToRight;
             foreach (CommandBase command in group.Commands)
             {
                 CommandBase c = command;
@@ -250,6 +248,8 @@ namespace Janus.Windows.Ribbon
                 buttons.Controls.Add(button);
             }
             box.Controls.Add(buttons);
+            Size size = buttons.PreferredSize;
+            box.Size = new Size(Math.Max(size.Width + 8, 60), size.Height + 24);
             return box;
         }
     }
