@@ -174,16 +174,36 @@ namespace Janus.Windows.GridEX
             set { visible = value; grid.ApplyVisible(this); }
         }
 
+        private int width = -1;
+
         public int Width
         {
             get { return Shown.Width; }
-            set { Shown.Width = Math.Max(value, 2); }
+            set { width = Math.Max(value, 2); Shown.Width = width; }
         }
 
         public EditType EditType
         {
             get { return editType; }
-            set { editType = value; grid.ApplyEditable(); }
+            set
+            {
+                editType = value;
+                if (value == EditType.CheckBox && !(Shown is DataGridViewCheckBoxColumn)) grid.ReplaceShown(this, new DataGridViewCheckBoxColumn());
+                grid.ApplyEditable();
+            }
+        }
+
+        /// <summary>Takes the settings the code gave the column at the same position before the
+        /// columns were rebuilt from a new data source (a layout keeps them across bindings).</summary>
+        internal void TakeSettings(GridEXColumn old)
+        {
+            if (old.caption != null) Caption = old.caption;
+            if (old.width > 0) Width = old.width;
+            if (!old.visible) Visible = false;
+            if (old.editType != EditType.Default) EditType = old.editType;
+            FilterEditType = old.FilterEditType;
+            SelectableCells = old.SelectableCells;
+            FilterValue = old.FilterValue;
         }
 
         public FilterEditType FilterEditType { get; set; }
