@@ -5,7 +5,7 @@ using System.Windows.Forms;
 using CrystalDecisions.CrystalReports.Engine;
 using CrystalDecisions.Shared;
 using DevComponents.DotNetBar.Controls;
-using FensaroTextbox;
+using fensaro;
 using Janus.Data;
 using Janus.Windows.GridEX;
 using System.Data.Sql;

@@ -53,7 +53,7 @@ namespace Bravara
             this.textboxX_chekad32.Name = "textboxX_chekad32";
             this.textboxX_chekad32.Size = new System.Drawing.Size(110, 21);
             this.textboxX_chekad32.TabIndex = 295;
-            this.textboxX_chekad32.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad32.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad32.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX42
@@ -78,7 +78,7 @@ namespace Bravara
             this.textboxX_chekad33.Name = "textboxX_chekad33";
             this.textboxX_chekad33.Size = new System.Drawing.Size(83, 21);
             this.textboxX_chekad33.TabIndex = 293;
-            this.textboxX_chekad33.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad33.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad33.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX44
@@ -170,7 +170,7 @@ namespace Bravara
             this.textboxX_chekad34.Name = "textboxX_chekad34";
             this.textboxX_chekad34.Size = new System.Drawing.Size(83, 21);
             this.textboxX_chekad34.TabIndex = 288;
-            this.textboxX_chekad34.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad34.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad34.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad35
@@ -183,7 +183,7 @@ namespace Bravara
             this.textboxX_chekad35.Name = "textboxX_chekad35";
             this.textboxX_chekad35.Size = new System.Drawing.Size(740, 21);
             this.textboxX_chekad35.TabIndex = 287;
-            this.textboxX_chekad35.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad35.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad35.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX46
@@ -263,7 +263,7 @@ namespace Bravara
             this.textboxX_chekad41.Name = "textboxX_chekad41";
             this.textboxX_chekad41.Size = new System.Drawing.Size(631, 21);
             this.textboxX_chekad41.TabIndex = 307;
-            this.textboxX_chekad41.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad41.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad41.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad40
@@ -277,7 +277,7 @@ namespace Bravara
             this.textboxX_chekad40.Name = "textboxX_chekad40";
             this.textboxX_chekad40.Size = new System.Drawing.Size(110, 21);
             this.textboxX_chekad40.TabIndex = 306;
-            this.textboxX_chekad40.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad40.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad40.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_chekad40.WatermarkText = "انتخاب با F1";
             // 
@@ -292,7 +292,7 @@ namespace Bravara
             this.textboxX_chekad36.Name = "textboxX_chekad36";
             this.textboxX_chekad36.Size = new System.Drawing.Size(110, 21);
             this.textboxX_chekad36.TabIndex = 305;
-            this.textboxX_chekad36.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad36.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad36.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX41
@@ -317,7 +317,7 @@ namespace Bravara
             this.textboxX_chekad37.Name = "textboxX_chekad37";
             this.textboxX_chekad37.Size = new System.Drawing.Size(83, 21);
             this.textboxX_chekad37.TabIndex = 303;
-            this.textboxX_chekad37.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad37.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad37.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX47
@@ -364,7 +364,7 @@ namespace Bravara
             this.textboxX_chekad38.Name = "textboxX_chekad38";
             this.textboxX_chekad38.Size = new System.Drawing.Size(83, 21);
             this.textboxX_chekad38.TabIndex = 298;
-            this.textboxX_chekad38.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad38.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad38.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad39
@@ -377,7 +377,7 @@ namespace Bravara
             this.textboxX_chekad39.Name = "textboxX_chekad39";
             this.textboxX_chekad39.Size = new System.Drawing.Size(740, 21);
             this.textboxX_chekad39.TabIndex = 297;
-            this.textboxX_chekad39.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad39.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad39.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX50
@@ -489,7 +489,7 @@ namespace Bravara
             this.textboxX_chekad7.Name = "textboxX_chekad7";
             this.textboxX_chekad7.Size = new System.Drawing.Size(137, 21);
             this.textboxX_chekad7.TabIndex = 220;
-            this.textboxX_chekad7.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad7.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad7.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_chekad7.WatermarkText = "متر مربع";
             // 
@@ -516,7 +516,7 @@ namespace Bravara
             this.textboxX_chekad6.Name = "textboxX_chekad6";
             this.textboxX_chekad6.Size = new System.Drawing.Size(137, 21);
             this.textboxX_chekad6.TabIndex = 218;
-            this.textboxX_chekad6.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad6.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad6.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_chekad6.WatermarkText = "متر مربع";
             // 
@@ -541,7 +541,7 @@ namespace Bravara
             this.textboxX_chekad8.Name = "textboxX_chekad8";
             this.textboxX_chekad8.Size = new System.Drawing.Size(565, 21);
             this.textboxX_chekad8.TabIndex = 216;
-            this.textboxX_chekad8.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad8.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad8.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX4
@@ -565,7 +565,7 @@ namespace Bravara
             this.textboxX_chekad9.Name = "textboxX_chekad9";
             this.textboxX_chekad9.Size = new System.Drawing.Size(59, 21);
             this.textboxX_chekad9.TabIndex = 211;
-            this.textboxX_chekad9.TypeAll = ChekadTextbox.TypeAll.Other;
+            this.textboxX_chekad9.TypeAll = fensaro.TypeAll.other;
             this.textboxX_chekad9.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX6

@@ -1,7 +1,7 @@
 using Janus.Windows.GridEX;
 using System.Drawing;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using System.Collections.Generic;
 
@@ -61,7 +61,7 @@ namespace Bravara
             this.textboxX_fensaro30.Name = "textboxX_fensaro30";
             this.textboxX_fensaro30.Size = new System.Drawing.Size(83, 21);
             this.textboxX_fensaro30.TabIndex = 254;
-            this.textboxX_fensaro30.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro30.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -80,7 +80,7 @@ namespace Bravara
             this.textboxX_fensaro31.Name = "textboxX_fensaro31";
             this.textboxX_fensaro31.Size = new System.Drawing.Size(740, 21);
             this.textboxX_fensaro31.TabIndex = 252;
-            this.textboxX_fensaro31.TypeAll = FensaroTextbox.TypeAll.Web_Names;
+            this.textboxX_fensaro31.TypeAll = fensaro.TypeAll.Web_Names;
             // 
             // 
             // 
@@ -151,7 +151,7 @@ namespace Bravara
             this.textboxX_fensaro52.Name = "textboxX_fensaro52";
             this.textboxX_fensaro52.Size = new System.Drawing.Size(154, 21);
             this.textboxX_fensaro52.TabIndex = 317;
-            this.textboxX_fensaro52.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro52.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -204,7 +204,7 @@ namespace Bravara
             this.textboxX_fensaro46.Name = "textboxX_fensaro46";
             this.textboxX_fensaro46.Size = new System.Drawing.Size(78, 21);
             this.textboxX_fensaro46.TabIndex = 255;
-            this.textboxX_fensaro46.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro46.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -247,7 +247,7 @@ namespace Bravara
             this.textboxX_fensaro47.Name = "textboxX_fensaro47";
             this.textboxX_fensaro47.Size = new System.Drawing.Size(78, 21);
             this.textboxX_fensaro47.TabIndex = 252;
-            this.textboxX_fensaro47.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro47.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -266,7 +266,7 @@ namespace Bravara
             this.textboxX_fensaro48.Name = "textboxX_fensaro48";
             this.textboxX_fensaro48.Size = new System.Drawing.Size(63, 21);
             this.textboxX_fensaro48.TabIndex = 251;
-            this.textboxX_fensaro48.TypeAll = FensaroTextbox.TypeAll.Number_English;
+            this.textboxX_fensaro48.TypeAll = fensaro.TypeAll.Number_English;
             // 
             // 
             // 
@@ -298,7 +298,7 @@ namespace Bravara
             this.textboxX_fensaro49.Name = "textboxX_fensaro49";
             this.textboxX_fensaro49.Size = new System.Drawing.Size(63, 21);
             this.textboxX_fensaro49.TabIndex = 249;
-            this.textboxX_fensaro49.TypeAll = FensaroTextbox.TypeAll.Number_English;
+            this.textboxX_fensaro49.TypeAll = fensaro.TypeAll.Number_English;
             // 
             // 
             // 
@@ -328,7 +328,7 @@ namespace Bravara
             this.textboxX_fensaro50.Name = "textboxX_fensaro50";
             this.textboxX_fensaro50.Size = new System.Drawing.Size(565, 21);
             this.textboxX_fensaro50.TabIndex = 247;
-            this.textboxX_fensaro50.TypeAll = FensaroTextbox.TypeAll.Web_Names;
+            this.textboxX_fensaro50.TypeAll = fensaro.TypeAll.Web_Names;
             // 
             // 
             // 
@@ -358,7 +358,7 @@ namespace Bravara
             this.textboxX_fensaro51.Name = "textboxX_fensaro51";
             this.textboxX_fensaro51.Size = new System.Drawing.Size(240, 21);
             this.textboxX_fensaro51.TabIndex = 245;
-            this.textboxX_fensaro51.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro51.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -481,7 +481,7 @@ namespace Bravara
             this.textboxX_fensaro5.Name = "textboxX_fensaro5";
             this.textboxX_fensaro5.Size = new System.Drawing.Size(94, 21);
             this.textboxX_fensaro5.TabIndex = 228;
-            this.textboxX_fensaro5.TypeAll = FensaroTextbox.TypeAll.Price_Parakandeh;
+            this.textboxX_fensaro5.TypeAll = fensaro.TypeAll.Price_Parakandeh;
             // 
             // 
             // 
@@ -511,7 +511,7 @@ namespace Bravara
             this.textboxX_fensaro4.Name = "textboxX_fensaro4";
             this.textboxX_fensaro4.Size = new System.Drawing.Size(94, 21);
             this.textboxX_fensaro4.TabIndex = 226;
-            this.textboxX_fensaro4.TypeAll = FensaroTextbox.TypeAll.Price_Parakandeh;
+            this.textboxX_fensaro4.TypeAll = fensaro.TypeAll.Price_Parakandeh;
             // 
             // 
             // 
@@ -541,7 +541,7 @@ namespace Bravara
             this.textboxX_fensaro3.Name = "textboxX_fensaro3";
             this.textboxX_fensaro3.Size = new System.Drawing.Size(94, 21);
             this.textboxX_fensaro3.TabIndex = 224;
-            this.textboxX_fensaro3.TypeAll = FensaroTextbox.TypeAll.English_Number;
+            this.textboxX_fensaro3.TypeAll = fensaro.TypeAll.English_Number;
             // 
             // 
             // 
@@ -571,7 +571,7 @@ namespace Bravara
             this.textboxX_fensaro10.Name = "textboxX_fensaro10";
             this.textboxX_fensaro10.Size = new System.Drawing.Size(752, 21);
             this.textboxX_fensaro10.TabIndex = 222;
-            this.textboxX_fensaro10.TypeAll = FensaroTextbox.TypeAll.Start03_Number;
+            this.textboxX_fensaro10.TypeAll = fensaro.TypeAll.Start03_Number;
             // 
             // 
             // 
@@ -590,7 +590,7 @@ namespace Bravara
             this.textboxX_fensaro1.Name = "textboxX_fensaro1";
             this.textboxX_fensaro1.Size = new System.Drawing.Size(752, 21);
             this.textboxX_fensaro1.TabIndex = 216;
-            this.textboxX_fensaro1.TypeAll = FensaroTextbox.TypeAll.Web_Names;
+            this.textboxX_fensaro1.TypeAll = fensaro.TypeAll.Web_Names;
             // 
             // 
             // 
@@ -708,7 +708,7 @@ namespace Bravara
             this.textboxX_fensaro42.Name = "textboxX_fensaro42";
             this.textboxX_fensaro42.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro42.TabIndex = 312;
-            this.textboxX_fensaro42.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro42.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -739,7 +739,7 @@ namespace Bravara
             this.textboxX_fensaro43.Name = "textboxX_fensaro43";
             this.textboxX_fensaro43.Size = new System.Drawing.Size(83, 21);
             this.textboxX_fensaro43.TabIndex = 310;
-            this.textboxX_fensaro43.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro43.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -816,7 +816,7 @@ namespace Bravara
             this.textboxX_fensaro44.Name = "textboxX_fensaro44";
             this.textboxX_fensaro44.Size = new System.Drawing.Size(83, 21);
             this.textboxX_fensaro44.TabIndex = 306;
-            this.textboxX_fensaro44.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro44.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 
@@ -835,7 +835,7 @@ namespace Bravara
             this.textboxX_fensaro45.Name = "textboxX_fensaro45";
             this.textboxX_fensaro45.Size = new System.Drawing.Size(740, 21);
             this.textboxX_fensaro45.TabIndex = 305;
-            this.textboxX_fensaro45.TypeAll = FensaroTextbox.TypeAll.Web_Names;
+            this.textboxX_fensaro45.TypeAll = fensaro.TypeAll.Web_Names;
             // 
             // 
             // 
@@ -947,7 +947,7 @@ namespace Bravara
             this.textboxX_fensaro22.Name = "textboxX_fensaro22";
             this.textboxX_fensaro22.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro22.TabIndex = 243;
-            this.textboxX_fensaro22.TypeAll = FensaroTextbox.TypeAll.Number_Zarib;
+            this.textboxX_fensaro22.TypeAll = fensaro.TypeAll.Number_Zarib;
             // 
             // 
             // 

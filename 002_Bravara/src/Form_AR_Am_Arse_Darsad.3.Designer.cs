@@ -27,7 +27,7 @@ namespace Bravara
             this.textboxX_fensaro53.Name = "textboxX_fensaro53";
             this.textboxX_fensaro53.Size = new System.Drawing.Size(78, 21);
             this.textboxX_fensaro53.TabIndex = 345;
-            this.textboxX_fensaro53.TypeAll = FensaroTextbox.TypeAll.چیزی_نیست;
+            this.textboxX_fensaro53.TypeAll = fensaro.TypeAll.چیزی_نیست;
             this.textboxX_fensaro53.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideOnFocus;
             // 
             // labelX71
@@ -64,7 +64,7 @@ namespace Bravara
             this.textboxX_fensaro60.Name = "textboxX_fensaro60";
             this.textboxX_fensaro60.Size = new System.Drawing.Size(78, 21);
             this.textboxX_fensaro60.TabIndex = 342;
-            this.textboxX_fensaro60.TypeAll = FensaroTextbox.TypeAll.چیزی_نیست;
+            this.textboxX_fensaro60.TypeAll = fensaro.TypeAll.چیزی_نیست;
             this.textboxX_fensaro60.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideOnFocus;
             // 
             // textboxX_fensaro62
@@ -79,7 +79,7 @@ namespace Bravara
             this.textboxX_fensaro62.Name = "textboxX_fensaro62";
             this.textboxX_fensaro62.Size = new System.Drawing.Size(124, 21);
             this.textboxX_fensaro62.TabIndex = 339;
-            this.textboxX_fensaro62.TypeAll = FensaroTextbox.TypeAll.چیزی_نیست;
+            this.textboxX_fensaro62.TypeAll = fensaro.TypeAll.چیزی_نیست;
             this.textboxX_fensaro62.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideOnFocus;
             // 
             // labelX74
@@ -103,7 +103,7 @@ namespace Bravara
             this.textboxX_fensaro63.Name = "textboxX_fensaro63";
             this.textboxX_fensaro63.Size = new System.Drawing.Size(565, 21);
             this.textboxX_fensaro63.TabIndex = 337;
-            this.textboxX_fensaro63.TypeAll = FensaroTextbox.TypeAll.چیزی_نیست;
+            this.textboxX_fensaro63.TypeAll = fensaro.TypeAll.چیزی_نیست;
             this.textboxX_fensaro63.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideOnFocus;
             // 
             // labelX75

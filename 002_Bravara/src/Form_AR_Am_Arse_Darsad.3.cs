@@ -27,7 +27,7 @@ namespace Bravara
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(Bravara.Form_AR_Am_Arse_Darsad));
             this.textboxX_fensaro23.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro23.TabIndex = 240;
-            this.textboxX_fensaro23.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro23.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro23.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX21.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX21.AutoSize = true;
@@ -45,7 +45,7 @@ namespace Bravara
             this.textboxX_fensaro17.Name = "textboxX_fensaro17";
             this.textboxX_fensaro17.Size = new System.Drawing.Size(137, 21);
             this.textboxX_fensaro17.TabIndex = 220;
-            this.textboxX_fensaro17.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro17.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro17.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro17.WatermarkText = "متر مربع";
             this.labelX23.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -66,7 +66,7 @@ namespace Bravara
             this.textboxX_fensaro19.Name = "textboxX_fensaro19";
             this.textboxX_fensaro19.Size = new System.Drawing.Size(137, 21);
             this.textboxX_fensaro19.TabIndex = 218;
-            this.textboxX_fensaro19.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro19.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro19.WatermarkText = "متر مربع";
             this.labelX24.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -85,7 +85,7 @@ namespace Bravara
             this.textboxX_fensaro20.Name = "textboxX_fensaro20";
             this.textboxX_fensaro20.Size = new System.Drawing.Size(565, 21);
             this.textboxX_fensaro20.TabIndex = 216;
-            this.textboxX_fensaro20.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro20.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX25.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX25.AutoSize = true;
@@ -103,7 +103,7 @@ namespace Bravara
             this.textboxX_fensaro21.Name = "textboxX_fensaro21";
             this.textboxX_fensaro21.Size = new System.Drawing.Size(85, 21);
             this.textboxX_fensaro21.TabIndex = 211;
-            this.textboxX_fensaro21.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro21.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro21.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX26.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX26.AutoSize = true;
@@ -198,7 +198,7 @@ namespace Bravara
             this.textboxX_fensaro18.Name = "textboxX_fensaro18";
             this.textboxX_fensaro18.Size = new System.Drawing.Size(51, 21);
             this.textboxX_fensaro18.TabIndex = 249;
-            this.textboxX_fensaro18.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro18.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX22.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX22.AutoSize = true;
@@ -218,7 +218,7 @@ namespace Bravara
             this.textboxX_fensaro15.Name = "textboxX_fensaro15";
             this.textboxX_fensaro15.Size = new System.Drawing.Size(51, 21);
             this.textboxX_fensaro15.TabIndex = 246;
-            this.textboxX_fensaro15.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro15.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX19.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX19.AutoSize = true;
@@ -238,7 +238,7 @@ namespace Bravara
             this.textboxX_fensaro16.Name = "textboxX_fensaro16";
             this.textboxX_fensaro16.Size = new System.Drawing.Size(51, 21);
             this.textboxX_fensaro16.TabIndex = 244;
-            this.textboxX_fensaro16.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro16.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX20.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX20.AutoSize = true;
@@ -258,7 +258,7 @@ namespace Bravara
             this.textboxX_fensaro14.Name = "textboxX_fensaro14";
             this.textboxX_fensaro14.Size = new System.Drawing.Size(51, 21);
             this.textboxX_fensaro14.TabIndex = 242;
-            this.textboxX_fensaro14.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro14.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX10.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX10.AutoSize = true;
@@ -278,7 +278,7 @@ namespace Bravara
             this.textboxX_fensaro2.Name = "textboxX_fensaro2";
             this.textboxX_fensaro2.Size = new System.Drawing.Size(51, 21);
             this.textboxX_fensaro2.TabIndex = 240;
-            this.textboxX_fensaro2.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro2.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro2.TextChanged += new System.EventHandler(this.textboxX_fensaro2_TextChanged);
             this.textboxX_fensaro13.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -291,7 +291,7 @@ namespace Bravara
             this.textboxX_fensaro13.Name = "textboxX_fensaro13";
             this.textboxX_fensaro13.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro13.TabIndex = 239;
-            this.textboxX_fensaro13.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro13.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX18.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX18.AutoSize = true;
@@ -473,7 +473,7 @@ namespace Bravara
             this.textboxX_fensaro11.Name = "textboxX_fensaro11";
             this.textboxX_fensaro11.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro11.TabIndex = 225;
-            this.textboxX_fensaro11.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro11.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX11.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX11.AutoSize = true;
@@ -491,7 +491,7 @@ namespace Bravara
             this.textboxX_fensaro12.Name = "textboxX_fensaro12";
             this.textboxX_fensaro12.Size = new System.Drawing.Size(821, 21);
             this.textboxX_fensaro12.TabIndex = 223;
-            this.textboxX_fensaro12.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro12.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX12.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX12.AutoSize = true;
@@ -599,7 +599,7 @@ namespace Bravara
             this.textboxX_fensaro25.Name = "textboxX_fensaro25";
             this.textboxX_fensaro25.Size = new System.Drawing.Size(110, 21);
             this.textboxX_fensaro25.TabIndex = 284;
-            this.textboxX_fensaro25.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro25.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro25.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX30.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX30.AutoSize = true;
@@ -618,7 +618,7 @@ namespace Bravara
             this.textboxX_fensaro26.Name = "textboxX_fensaro26";
             this.textboxX_fensaro26.Size = new System.Drawing.Size(83, 21);
             this.textboxX_fensaro26.TabIndex = 282;
-            this.textboxX_fensaro26.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro26.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro26.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX31.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX31.AutoSize = true;
@@ -755,7 +755,7 @@ namespace Bravara
             this.textboxX_fensaro27.Name = "textboxX_fensaro27";
             this.textboxX_fensaro27.Size = new System.Drawing.Size(83, 21);
             this.textboxX_fensaro27.TabIndex = 276;
-            this.textboxX_fensaro27.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro27.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro27.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro28.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.textboxX_fensaro28.Border.Class = "TextBoxBorder";
@@ -765,7 +765,7 @@ namespace Bravara
             this.textboxX_fensaro28.Name = "textboxX_fensaro28";
             this.textboxX_fensaro28.Size = new System.Drawing.Size(740, 21);
             this.textboxX_fensaro28.TabIndex = 275;
-            this.textboxX_fensaro28.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+            this.textboxX_fensaro28.TypeAll = fensaro.TypeAll.مبلغ;
             this.textboxX_fensaro28.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX40.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX40.AutoSize = true;

@@ -162,7 +162,7 @@ namespace Bravara
             this.textboxX_fensaro271.Name = "textboxX_fensaro271";
             this.textboxX_fensaro271.Size = new System.Drawing.Size(89, 20);
             this.textboxX_fensaro271.TabIndex = 618;
-            this.textboxX_fensaro271.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro271.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro271.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX282
@@ -184,7 +184,7 @@ namespace Bravara
             this.textboxX_fensaro270.Name = "textboxX_fensaro270";
             this.textboxX_fensaro270.Size = new System.Drawing.Size(315, 20);
             this.textboxX_fensaro270.TabIndex = 616;
-            this.textboxX_fensaro270.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro270.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro270.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX250
@@ -255,7 +255,7 @@ namespace Bravara
             this.textboxX_fensaro233.Name = "textboxX_fensaro233";
             this.textboxX_fensaro233.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro233.TabIndex = 613;
-            this.textboxX_fensaro233.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro233.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro233.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro237
@@ -267,7 +267,7 @@ namespace Bravara
             this.textboxX_fensaro237.Name = "textboxX_fensaro237";
             this.textboxX_fensaro237.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro237.TabIndex = 612;
-            this.textboxX_fensaro237.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro237.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro237.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX277
@@ -289,7 +289,7 @@ namespace Bravara
             this.textboxX_fensaro264.Name = "textboxX_fensaro264";
             this.textboxX_fensaro264.Size = new System.Drawing.Size(264, 20);
             this.textboxX_fensaro264.TabIndex = 610;
-            this.textboxX_fensaro264.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro264.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro264.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX278
@@ -311,7 +311,7 @@ namespace Bravara
             this.textboxX_fensaro265.Name = "textboxX_fensaro265";
             this.textboxX_fensaro265.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro265.TabIndex = 608;
-            this.textboxX_fensaro265.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro265.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro265.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX279
@@ -344,7 +344,7 @@ namespace Bravara
             this.textboxX_fensaro266.Name = "textboxX_fensaro266";
             this.textboxX_fensaro266.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro266.TabIndex = 605;
-            this.textboxX_fensaro266.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro266.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro266.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX281
@@ -388,7 +388,7 @@ namespace Bravara
             this.textboxX_fensaro267.Name = "textboxX_fensaro267";
             this.textboxX_fensaro267.Size = new System.Drawing.Size(92, 20);
             this.textboxX_fensaro267.TabIndex = 601;
-            this.textboxX_fensaro267.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro267.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro267.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro268
@@ -400,7 +400,7 @@ namespace Bravara
             this.textboxX_fensaro268.Name = "textboxX_fensaro268";
             this.textboxX_fensaro268.Size = new System.Drawing.Size(287, 20);
             this.textboxX_fensaro268.TabIndex = 599;
-            this.textboxX_fensaro268.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro268.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro268.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX17
@@ -423,7 +423,7 @@ namespace Bravara
             this.textboxX_fensaro269.Name = "textboxX_fensaro269";
             this.textboxX_fensaro269.Size = new System.Drawing.Size(92, 20);
             this.textboxX_fensaro269.TabIndex = 596;
-            this.textboxX_fensaro269.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro269.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro269.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem22
@@ -519,7 +519,7 @@ namespace Bravara
             this.textboxX_fensaro256.Name = "textboxX_fensaro256";
             this.textboxX_fensaro256.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro256.TabIndex = 588;
-            this.textboxX_fensaro256.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro256.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro256.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro257
@@ -531,7 +531,7 @@ namespace Bravara
             this.textboxX_fensaro257.Name = "textboxX_fensaro257";
             this.textboxX_fensaro257.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro257.TabIndex = 587;
-            this.textboxX_fensaro257.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro257.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro257.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX271
@@ -553,7 +553,7 @@ namespace Bravara
             this.textboxX_fensaro258.Name = "textboxX_fensaro258";
             this.textboxX_fensaro258.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro258.TabIndex = 585;
-            this.textboxX_fensaro258.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro258.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro258.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX272
@@ -575,7 +575,7 @@ namespace Bravara
             this.textboxX_fensaro259.Name = "textboxX_fensaro259";
             this.textboxX_fensaro259.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro259.TabIndex = 583;
-            this.textboxX_fensaro259.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro259.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro259.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX273
@@ -608,7 +608,7 @@ namespace Bravara
             this.textboxX_fensaro260.Name = "textboxX_fensaro260";
             this.textboxX_fensaro260.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro260.TabIndex = 580;
-            this.textboxX_fensaro260.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro260.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro260.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX275
@@ -652,7 +652,7 @@ namespace Bravara
             this.textboxX_fensaro261.Name = "textboxX_fensaro261";
             this.textboxX_fensaro261.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro261.TabIndex = 576;
-            this.textboxX_fensaro261.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro261.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro261.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro262
@@ -664,7 +664,7 @@ namespace Bravara
             this.textboxX_fensaro262.Name = "textboxX_fensaro262";
             this.textboxX_fensaro262.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro262.TabIndex = 574;
-            this.textboxX_fensaro262.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro262.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro262.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX19
@@ -687,7 +687,7 @@ namespace Bravara
             this.textboxX_fensaro263.Name = "textboxX_fensaro263";
             this.textboxX_fensaro263.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro263.TabIndex = 571;
-            this.textboxX_fensaro263.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro263.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro263.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem21
@@ -808,7 +808,7 @@ namespace Bravara
             this.textboxX_fensaro238.Name = "textboxX_fensaro238";
             this.textboxX_fensaro238.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro238.TabIndex = 588;
-            this.textboxX_fensaro238.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro238.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro238.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro239
@@ -820,7 +820,7 @@ namespace Bravara
             this.textboxX_fensaro239.Name = "textboxX_fensaro239";
             this.textboxX_fensaro239.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro239.TabIndex = 587;
-            this.textboxX_fensaro239.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro239.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro239.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX253
@@ -842,7 +842,7 @@ namespace Bravara
             this.textboxX_fensaro240.Name = "textboxX_fensaro240";
             this.textboxX_fensaro240.Size = new System.Drawing.Size(272, 20);
             this.textboxX_fensaro240.TabIndex = 585;
-            this.textboxX_fensaro240.TypeAll = FensaroTextbox.TypeAll.FaDigits;
+            this.textboxX_fensaro240.TypeAll = fensaro.TypeAll.FaDigits;
             this.textboxX_fensaro240.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX255

@@ -2,7 +2,7 @@ namespace Bravara {
     using System.Drawing;
     using System.Windows.Forms;
     using DevComponents.DotNetBar;
-    using FensaroTextbox;
+    using fensaro;
     
     
     public partial class Form_AR_Mohasebe : Form {

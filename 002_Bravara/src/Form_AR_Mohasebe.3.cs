@@ -21,7 +21,7 @@ namespace Bravara
             this.textboxX_fensaro251.Name = "textboxX_fensaro251";
             this.textboxX_fensaro251.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro251.TabIndex = 583;
-            this.textboxX_fensaro251.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro251.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro251.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX264
@@ -54,7 +54,7 @@ namespace Bravara
             this.textboxX_fensaro252.Name = "textboxX_fensaro252";
             this.textboxX_fensaro252.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro252.TabIndex = 580;
-            this.textboxX_fensaro252.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro252.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro252.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX266
@@ -98,7 +98,7 @@ namespace Bravara
             this.textboxX_fensaro253.Name = "textboxX_fensaro253";
             this.textboxX_fensaro253.Size = new System.Drawing.Size(92, 20);
             this.textboxX_fensaro253.TabIndex = 576;
-            this.textboxX_fensaro253.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro253.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro253.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro254
@@ -110,7 +110,7 @@ namespace Bravara
             this.textboxX_fensaro254.Name = "textboxX_fensaro254";
             this.textboxX_fensaro254.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro254.TabIndex = 574;
-            this.textboxX_fensaro254.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro254.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro254.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX18
@@ -133,7 +133,7 @@ namespace Bravara
             this.textboxX_fensaro255.Name = "textboxX_fensaro255";
             this.textboxX_fensaro255.Size = new System.Drawing.Size(92, 20);
             this.textboxX_fensaro255.TabIndex = 571;
-            this.textboxX_fensaro255.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro255.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro255.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem20
@@ -254,7 +254,7 @@ namespace Bravara
             this.textboxX_fensaro215.Name = "textboxX_fensaro215";
             this.textboxX_fensaro215.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro215.TabIndex = 599;
-            this.textboxX_fensaro215.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro215.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro215.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro214
@@ -267,7 +267,7 @@ namespace Bravara
             this.textboxX_fensaro214.Name = "textboxX_fensaro214";
             this.textboxX_fensaro214.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro214.TabIndex = 597;
-            this.textboxX_fensaro214.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro214.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro214.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro214.WatermarkText = "انتخاب با F1";
             // 
@@ -345,7 +345,7 @@ namespace Bravara
             this.textboxX_fensaro203.Name = "textboxX_fensaro203";
             this.textboxX_fensaro203.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro203.TabIndex = 593;
-            this.textboxX_fensaro203.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro203.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro203.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX210
@@ -368,7 +368,7 @@ namespace Bravara
             this.textboxX_fensaro204.Name = "textboxX_fensaro204";
             this.textboxX_fensaro204.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro204.TabIndex = 590;
-            this.textboxX_fensaro204.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro204.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro204.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX214
@@ -411,7 +411,7 @@ namespace Bravara
             this.textboxX_fensaro205.Name = "textboxX_fensaro205";
             this.textboxX_fensaro205.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro205.TabIndex = 588;
-            this.textboxX_fensaro205.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro205.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro205.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro206
@@ -423,7 +423,7 @@ namespace Bravara
             this.textboxX_fensaro206.Name = "textboxX_fensaro206";
             this.textboxX_fensaro206.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro206.TabIndex = 587;
-            this.textboxX_fensaro206.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro206.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro206.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX222
@@ -445,7 +445,7 @@ namespace Bravara
             this.textboxX_fensaro207.Name = "textboxX_fensaro207";
             this.textboxX_fensaro207.Size = new System.Drawing.Size(315, 20);
             this.textboxX_fensaro207.TabIndex = 585;
-            this.textboxX_fensaro207.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro207.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro207.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX223
@@ -467,7 +467,7 @@ namespace Bravara
             this.textboxX_fensaro208.Name = "textboxX_fensaro208";
             this.textboxX_fensaro208.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro208.TabIndex = 583;
-            this.textboxX_fensaro208.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro208.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro208.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX224
@@ -500,7 +500,7 @@ namespace Bravara
             this.textboxX_fensaro209.Name = "textboxX_fensaro209";
             this.textboxX_fensaro209.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro209.TabIndex = 580;
-            this.textboxX_fensaro209.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro209.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro209.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX226
@@ -544,7 +544,7 @@ namespace Bravara
             this.textboxX_fensaro210.Name = "textboxX_fensaro210";
             this.textboxX_fensaro210.Size = new System.Drawing.Size(114, 20);
             this.textboxX_fensaro210.TabIndex = 576;
-            this.textboxX_fensaro210.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro210.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro210.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro211
@@ -556,7 +556,7 @@ namespace Bravara
             this.textboxX_fensaro211.Name = "textboxX_fensaro211";
             this.textboxX_fensaro211.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro211.TabIndex = 574;
-            this.textboxX_fensaro211.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro211.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro211.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX15
@@ -579,7 +579,7 @@ namespace Bravara
             this.textboxX_fensaro212.Name = "textboxX_fensaro212";
             this.textboxX_fensaro212.Size = new System.Drawing.Size(114, 20);
             this.textboxX_fensaro212.TabIndex = 571;
-            this.textboxX_fensaro212.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro212.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro212.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem17
@@ -655,7 +655,7 @@ namespace Bravara
             this.textboxX_fensaro194.Name = "textboxX_fensaro194";
             this.textboxX_fensaro194.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro194.TabIndex = 570;
-            this.textboxX_fensaro194.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro194.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro194.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX209
@@ -689,7 +689,7 @@ namespace Bravara
             this.textboxX_fensaro193.Name = "textboxX_fensaro193";
             this.textboxX_fensaro193.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro193.TabIndex = 567;
-            this.textboxX_fensaro193.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro193.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro193.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX211
@@ -732,7 +732,7 @@ namespace Bravara
             this.textboxX_fensaro195.Name = "textboxX_fensaro195";
             this.textboxX_fensaro195.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro195.TabIndex = 562;
-            this.textboxX_fensaro195.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro195.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro195.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro196
@@ -744,7 +744,7 @@ namespace Bravara
             this.textboxX_fensaro196.Name = "textboxX_fensaro196";
             this.textboxX_fensaro196.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro196.TabIndex = 561;
-            this.textboxX_fensaro196.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro196.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro196.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX215
@@ -766,7 +766,7 @@ namespace Bravara
             this.textboxX_fensaro197.Name = "textboxX_fensaro197";
             this.textboxX_fensaro197.Size = new System.Drawing.Size(272, 20);
             this.textboxX_fensaro197.TabIndex = 559;
-            this.textboxX_fensaro197.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro197.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro197.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX216
@@ -788,7 +788,7 @@ namespace Bravara
             this.textboxX_fensaro198.Name = "textboxX_fensaro198";
             this.textboxX_fensaro198.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro198.TabIndex = 557;
-            this.textboxX_fensaro198.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro198.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro198.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX217
@@ -821,7 +821,7 @@ namespace Bravara
             this.textboxX_fensaro199.Name = "textboxX_fensaro199";
             this.textboxX_fensaro199.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro199.TabIndex = 554;
-            this.textboxX_fensaro199.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro199.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro199.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX219
@@ -865,7 +865,7 @@ namespace Bravara
             this.textboxX_fensaro200.Name = "textboxX_fensaro200";
             this.textboxX_fensaro200.Size = new System.Drawing.Size(92, 20);
             this.textboxX_fensaro200.TabIndex = 550;
-            this.textboxX_fensaro200.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro200.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro200.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro201
@@ -877,7 +877,7 @@ namespace Bravara
             this.textboxX_fensaro201.Name = "textboxX_fensaro201";
             this.textboxX_fensaro201.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro201.TabIndex = 548;
-            this.textboxX_fensaro201.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.textboxX_fensaro201.TypeAll = fensaro.TypeAll.number;
             this.textboxX_fensaro201.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
         }
     }

@@ -119,7 +119,7 @@ namespace Bravara
             this.textboxX_fensaro98.Name = "textboxX_fensaro98";
             this.textboxX_fensaro98.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro98.TabIndex = 375;
-            this.textboxX_fensaro98.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro98.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro98.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro99
@@ -132,7 +132,7 @@ namespace Bravara
             this.textboxX_fensaro99.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro99.TabIndex = 374;
             this.textboxX_fensaro99.Text = "10";
-            this.textboxX_fensaro99.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro99.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro99.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro97
@@ -144,7 +144,7 @@ namespace Bravara
             this.textboxX_fensaro97.Name = "textboxX_fensaro97";
             this.textboxX_fensaro97.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro97.TabIndex = 363;
-            this.textboxX_fensaro97.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro97.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro97.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX113
@@ -166,7 +166,7 @@ namespace Bravara
             this.textboxX_fensaro96.Name = "textboxX_fensaro96";
             this.textboxX_fensaro96.Size = new System.Drawing.Size(72, 20);
             this.textboxX_fensaro96.TabIndex = 361;
-            this.textboxX_fensaro96.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro96.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro96.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX85
@@ -188,7 +188,7 @@ namespace Bravara
             this.textboxX_fensaro72.Name = "textboxX_fensaro72";
             this.textboxX_fensaro72.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro72.TabIndex = 359;
-            this.textboxX_fensaro72.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro72.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro72.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro73
@@ -200,7 +200,7 @@ namespace Bravara
             this.textboxX_fensaro73.Name = "textboxX_fensaro73";
             this.textboxX_fensaro73.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro73.TabIndex = 358;
-            this.textboxX_fensaro73.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro73.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro73.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX86
@@ -222,7 +222,7 @@ namespace Bravara
             this.textboxX_fensaro74.Name = "textboxX_fensaro74";
             this.textboxX_fensaro74.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro74.TabIndex = 356;
-            this.textboxX_fensaro74.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro74.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro74.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX87
@@ -244,7 +244,7 @@ namespace Bravara
             this.textboxX_fensaro75.Name = "textboxX_fensaro75";
             this.textboxX_fensaro75.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro75.TabIndex = 354;
-            this.textboxX_fensaro75.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro75.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro75.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX88
@@ -276,7 +276,7 @@ namespace Bravara
             this.textboxX_fensaro76.Name = "textboxX_fensaro76";
             this.textboxX_fensaro76.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro76.TabIndex = 351;
-            this.textboxX_fensaro76.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro76.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro76.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX90
@@ -298,7 +298,7 @@ namespace Bravara
             this.textboxX_fensaro77.Name = "textboxX_fensaro77";
             this.textboxX_fensaro77.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro77.TabIndex = 349;
-            this.textboxX_fensaro77.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro77.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro77.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX91
@@ -320,7 +320,7 @@ namespace Bravara
             this.textboxX_fensaro78.Name = "textboxX_fensaro78";
             this.textboxX_fensaro78.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro78.TabIndex = 347;
-            this.textboxX_fensaro78.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro78.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro78.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX3
@@ -353,7 +353,7 @@ namespace Bravara
             this.textboxX_fensaro79.Name = "textboxX_fensaro79";
             this.textboxX_fensaro79.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro79.TabIndex = 344;
-            this.textboxX_fensaro79.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro79.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro79.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro80
@@ -365,7 +365,7 @@ namespace Bravara
             this.textboxX_fensaro80.Name = "textboxX_fensaro80";
             this.textboxX_fensaro80.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro80.TabIndex = 343;
-            this.textboxX_fensaro80.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro80.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro80.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX93
@@ -387,7 +387,7 @@ namespace Bravara
             this.textboxX_fensaro81.Name = "textboxX_fensaro81";
             this.textboxX_fensaro81.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro81.TabIndex = 341;
-            this.textboxX_fensaro81.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro81.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro81.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX94
@@ -409,7 +409,7 @@ namespace Bravara
             this.textboxX_fensaro82.Name = "textboxX_fensaro82";
             this.textboxX_fensaro82.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro82.TabIndex = 339;
-            this.textboxX_fensaro82.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro82.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro82.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX95
@@ -431,7 +431,7 @@ namespace Bravara
             this.textboxX_fensaro83.Name = "textboxX_fensaro83";
             this.textboxX_fensaro83.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro83.TabIndex = 337;
-            this.textboxX_fensaro83.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro83.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro83.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX96
@@ -453,7 +453,7 @@ namespace Bravara
             this.textboxX_fensaro84.Name = "textboxX_fensaro84";
             this.textboxX_fensaro84.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro84.TabIndex = 335;
-            this.textboxX_fensaro84.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro84.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro84.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX97
@@ -475,7 +475,7 @@ namespace Bravara
             this.textboxX_fensaro85.Name = "textboxX_fensaro85";
             this.textboxX_fensaro85.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro85.TabIndex = 333;
-            this.textboxX_fensaro85.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro85.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro85.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX98
@@ -497,7 +497,7 @@ namespace Bravara
             this.textboxX_fensaro86.Name = "textboxX_fensaro86";
             this.textboxX_fensaro86.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro86.TabIndex = 331;
-            this.textboxX_fensaro86.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro86.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro86.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX99
@@ -576,7 +576,7 @@ namespace Bravara
             this.textboxX_fensaro87.Name = "textboxX_fensaro87";
             this.textboxX_fensaro87.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro87.TabIndex = 326;
-            this.textboxX_fensaro87.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro87.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro87.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro88
@@ -588,7 +588,7 @@ namespace Bravara
             this.textboxX_fensaro88.Name = "textboxX_fensaro88";
             this.textboxX_fensaro88.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro88.TabIndex = 325;
-            this.textboxX_fensaro88.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro88.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro88.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX102
@@ -666,7 +666,7 @@ namespace Bravara
             this.textboxX_fensaro89.Name = "textboxX_fensaro89";
             this.textboxX_fensaro89.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro89.TabIndex = 320;
-            this.textboxX_fensaro89.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro89.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro89.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // comboBoxEx14
@@ -797,7 +797,7 @@ namespace Bravara
             this.textboxX_fensaro90.Name = "textboxX_fensaro90";
             this.textboxX_fensaro90.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro90.TabIndex = 315;
-            this.textboxX_fensaro90.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro90.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro90.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX107
@@ -819,7 +819,7 @@ namespace Bravara
             this.textboxX_fensaro91.Name = "textboxX_fensaro91";
             this.textboxX_fensaro91.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro91.TabIndex = 313;
-            this.textboxX_fensaro91.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro91.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro91.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX108
@@ -841,7 +841,7 @@ namespace Bravara
             this.textboxX_fensaro92.Name = "textboxX_fensaro92";
             this.textboxX_fensaro92.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro92.TabIndex = 311;
-            this.textboxX_fensaro92.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro92.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro92.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX109
@@ -863,7 +863,7 @@ namespace Bravara
             this.textboxX_fensaro93.Name = "textboxX_fensaro93";
             this.textboxX_fensaro93.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro93.TabIndex = 309;
-            this.textboxX_fensaro93.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro93.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro93.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX110
@@ -895,7 +895,7 @@ namespace Bravara
             this.textboxX_fensaro94.Name = "textboxX_fensaro94";
             this.textboxX_fensaro94.Size = new System.Drawing.Size(72, 20);
             this.textboxX_fensaro94.TabIndex = 306;
-            this.textboxX_fensaro94.TypeAll = FensaroTextbox.TypeAll.Not_Letter;
+            this.textboxX_fensaro94.TypeAll = fensaro.TypeAll.Not_Letter;
             this.textboxX_fensaro94.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX112

@@ -36,7 +36,7 @@ namespace Bravara
             textboxX_fensaro202.Name = "textboxX_fensaro202";
             textboxX_fensaro202.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro202.TabIndex = 545;
-            textboxX_fensaro202.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro202.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro202.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // tabItem15
@@ -107,7 +107,7 @@ namespace Bravara
             textboxX_fensaro167.Name = "textboxX_fensaro167";
             textboxX_fensaro167.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro167.TabIndex = 567;
-            textboxX_fensaro167.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro167.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro167.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX191
@@ -129,7 +129,7 @@ namespace Bravara
             textboxX_fensaro174.Name = "textboxX_fensaro174";
             textboxX_fensaro174.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro174.TabIndex = 565;
-            textboxX_fensaro174.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro174.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro174.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             textboxX_fensaro174.WatermarkText = "متر مربع";
             // 
@@ -218,7 +218,7 @@ namespace Bravara
             textboxX_fensaro175.Name = "textboxX_fensaro175";
             textboxX_fensaro175.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro175.TabIndex = 562;
-            textboxX_fensaro175.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro175.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro175.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro180
@@ -230,7 +230,7 @@ namespace Bravara
             textboxX_fensaro180.Name = "textboxX_fensaro180";
             textboxX_fensaro180.Size = new System.Drawing.Size(42, 20);
             textboxX_fensaro180.TabIndex = 561;
-            textboxX_fensaro180.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro180.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro180.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX204
@@ -252,7 +252,7 @@ namespace Bravara
             textboxX_fensaro186.Name = "textboxX_fensaro186";
             textboxX_fensaro186.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro186.TabIndex = 559;
-            textboxX_fensaro186.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro186.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro186.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX205
@@ -274,7 +274,7 @@ namespace Bravara
             textboxX_fensaro187.Name = "textboxX_fensaro187";
             textboxX_fensaro187.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro187.TabIndex = 557;
-            textboxX_fensaro187.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro187.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro187.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX206
@@ -307,7 +307,7 @@ namespace Bravara
             textboxX_fensaro188.Name = "textboxX_fensaro188";
             textboxX_fensaro188.Size = new System.Drawing.Size(783, 20);
             textboxX_fensaro188.TabIndex = 554;
-            textboxX_fensaro188.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro188.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro188.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX208
@@ -351,7 +351,7 @@ namespace Bravara
             textboxX_fensaro189.Name = "textboxX_fensaro189";
             textboxX_fensaro189.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro189.TabIndex = 550;
-            textboxX_fensaro189.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro189.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro189.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro190
@@ -363,7 +363,7 @@ namespace Bravara
             textboxX_fensaro190.Name = "textboxX_fensaro190";
             textboxX_fensaro190.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro190.TabIndex = 548;
-            textboxX_fensaro190.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro190.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro190.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // checkBoxX11
@@ -386,7 +386,7 @@ namespace Bravara
             textboxX_fensaro191.Name = "textboxX_fensaro191";
             textboxX_fensaro191.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro191.TabIndex = 545;
-            textboxX_fensaro191.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro191.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro191.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro192
@@ -398,7 +398,7 @@ namespace Bravara
             textboxX_fensaro192.Name = "textboxX_fensaro192";
             textboxX_fensaro192.Size = new System.Drawing.Size(313, 20);
             textboxX_fensaro192.TabIndex = 543;
-            textboxX_fensaro192.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro192.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro192.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // tabItem16
@@ -463,7 +463,7 @@ namespace Bravara
             textboxX_fensaro135.Name = "textboxX_fensaro135";
             textboxX_fensaro135.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro135.TabIndex = 479;
-            textboxX_fensaro135.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro135.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro135.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX149
@@ -659,7 +659,7 @@ namespace Bravara
             textboxX_fensaro134.Name = "textboxX_fensaro134";
             textboxX_fensaro134.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro134.TabIndex = 480;
-            textboxX_fensaro134.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro134.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro134.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro138
@@ -671,7 +671,7 @@ namespace Bravara
             textboxX_fensaro138.Name = "textboxX_fensaro138";
             textboxX_fensaro138.Size = new System.Drawing.Size(42, 20);
             textboxX_fensaro138.TabIndex = 477;
-            textboxX_fensaro138.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro138.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro138.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX152
@@ -693,7 +693,7 @@ namespace Bravara
             textboxX_fensaro142.Name = "textboxX_fensaro142";
             textboxX_fensaro142.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro142.TabIndex = 475;
-            textboxX_fensaro142.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro142.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro142.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX154
@@ -725,7 +725,7 @@ namespace Bravara
             textboxX_fensaro143.Name = "textboxX_fensaro143";
             textboxX_fensaro143.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro143.TabIndex = 472;
-            textboxX_fensaro143.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro143.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro143.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro144
@@ -737,7 +737,7 @@ namespace Bravara
             textboxX_fensaro144.Name = "textboxX_fensaro144";
             textboxX_fensaro144.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro144.TabIndex = 471;
-            textboxX_fensaro144.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro144.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro144.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX159
@@ -770,7 +770,7 @@ namespace Bravara
             textboxX_fensaro145.Name = "textboxX_fensaro145";
             textboxX_fensaro145.Size = new System.Drawing.Size(783, 20);
             textboxX_fensaro145.TabIndex = 468;
-            textboxX_fensaro145.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro145.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro145.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX161
@@ -814,7 +814,7 @@ namespace Bravara
             textboxX_fensaro146.Name = "textboxX_fensaro146";
             textboxX_fensaro146.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro146.TabIndex = 464;
-            textboxX_fensaro146.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro146.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro146.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro147
@@ -826,7 +826,7 @@ namespace Bravara
             textboxX_fensaro147.Name = "textboxX_fensaro147";
             textboxX_fensaro147.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro147.TabIndex = 462;
-            textboxX_fensaro147.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro147.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro147.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro148
@@ -838,7 +838,7 @@ namespace Bravara
             textboxX_fensaro148.Name = "textboxX_fensaro148";
             textboxX_fensaro148.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro148.TabIndex = 461;
-            textboxX_fensaro148.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro148.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro148.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // checkBoxX7
@@ -861,7 +861,7 @@ namespace Bravara
             textboxX_fensaro149.Name = "textboxX_fensaro149";
             textboxX_fensaro149.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro149.TabIndex = 455;
-            textboxX_fensaro149.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro149.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro149.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // textboxX_fensaro150
@@ -873,7 +873,7 @@ namespace Bravara
             textboxX_fensaro150.Name = "textboxX_fensaro150";
             textboxX_fensaro150.Size = new System.Drawing.Size(313, 20);
             textboxX_fensaro150.TabIndex = 453;
-            textboxX_fensaro150.TypeAll = FensaroTextbox.TypeAll.None;
+            textboxX_fensaro150.TypeAll = fensaro.TypeAll.None;
             textboxX_fensaro150.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // tabItem11

@@ -1,4 +1,4 @@
-using ChekadTextbox;
+using fensaro;
 
 namespace Bravara
 {
@@ -40,7 +40,7 @@ namespace Bravara
             this.textboxX_chekad41.Name = "textboxX_chekad41";
             this.textboxX_chekad41.Size = new System.Drawing.Size(49, 20);
             this.textboxX_chekad41.TabIndex = 291;
-            this.textboxX_chekad41.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad41.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad41.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.textboxX_chekad41.WatermarkText = "%";
             // 
@@ -63,7 +63,7 @@ namespace Bravara
             this.textboxX_chekad40.Name = "textboxX_chekad40";
             this.textboxX_chekad40.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad40.TabIndex = 289;
-            this.textboxX_chekad40.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad40.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad40.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // comboBoxEx7
@@ -120,7 +120,7 @@ namespace Bravara
             this.textboxX_chekad35.Name = "textboxX_chekad35";
             this.textboxX_chekad35.Size = new System.Drawing.Size(543, 20);
             this.textboxX_chekad35.TabIndex = 286;
-            this.textboxX_chekad35.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad35.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad35.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX41
@@ -152,7 +152,7 @@ namespace Bravara
             this.textboxX_chekad36.Name = "textboxX_chekad36";
             this.textboxX_chekad36.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad36.TabIndex = 283;
-            this.textboxX_chekad36.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad36.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad36.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX43
@@ -174,7 +174,7 @@ namespace Bravara
             this.textboxX_chekad37.Name = "textboxX_chekad37";
             this.textboxX_chekad37.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad37.TabIndex = 281;
-            this.textboxX_chekad37.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad37.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad37.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX44
@@ -196,7 +196,7 @@ namespace Bravara
             this.textboxX_chekad38.Name = "textboxX_chekad38";
             this.textboxX_chekad38.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad38.TabIndex = 279;
-            this.textboxX_chekad38.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad38.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad38.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX45
@@ -218,7 +218,7 @@ namespace Bravara
             this.textboxX_chekad39.Name = "textboxX_chekad39";
             this.textboxX_chekad39.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad39.TabIndex = 277;
-            this.textboxX_chekad39.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad39.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad39.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX46
@@ -456,7 +456,7 @@ namespace Bravara
             this.textboxX_chekad71.Name = "textboxX_chekad71";
             this.textboxX_chekad71.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad71.TabIndex = 377;
-            this.textboxX_chekad71.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad71.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad71.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX84
@@ -518,7 +518,7 @@ namespace Bravara
             this.textboxX_chekad70.Name = "textboxX_chekad70";
             this.textboxX_chekad70.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad70.TabIndex = 371;
-            this.textboxX_chekad70.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad70.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad70.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad69
@@ -531,7 +531,7 @@ namespace Bravara
             this.textboxX_chekad69.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad69.TabIndex = 370;
             this.textboxX_chekad69.Text = "2";
-            this.textboxX_chekad69.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad69.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad69.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad68
@@ -543,7 +543,7 @@ namespace Bravara
             this.textboxX_chekad68.Name = "textboxX_chekad68";
             this.textboxX_chekad68.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad68.TabIndex = 369;
-            this.textboxX_chekad68.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad68.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad68.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX79
@@ -575,7 +575,7 @@ namespace Bravara
             this.textboxX_chekad54.Name = "textboxX_chekad54";
             this.textboxX_chekad54.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad54.TabIndex = 366;
-            this.textboxX_chekad54.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad54.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad54.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad52
@@ -587,7 +587,7 @@ namespace Bravara
             this.textboxX_chekad52.Name = "textboxX_chekad52";
             this.textboxX_chekad52.Size = new System.Drawing.Size(392, 20);
             this.textboxX_chekad52.TabIndex = 365;
-            this.textboxX_chekad52.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad52.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad52.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX60
@@ -641,7 +641,7 @@ namespace Bravara
             this.textboxX_chekad67.Name = "textboxX_chekad67";
             this.textboxX_chekad67.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad67.TabIndex = 360;
-            this.textboxX_chekad67.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad67.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad67.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX51
@@ -663,7 +663,7 @@ namespace Bravara
             this.textboxX_chekad43.Name = "textboxX_chekad43";
             this.textboxX_chekad43.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad43.TabIndex = 358;
-            this.textboxX_chekad43.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad43.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad43.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad44
@@ -675,7 +675,7 @@ namespace Bravara
             this.textboxX_chekad44.Name = "textboxX_chekad44";
             this.textboxX_chekad44.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad44.TabIndex = 357;
-            this.textboxX_chekad44.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad44.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad44.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX52
@@ -697,7 +697,7 @@ namespace Bravara
             this.textboxX_chekad45.Name = "textboxX_chekad45";
             this.textboxX_chekad45.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad45.TabIndex = 355;
-            this.textboxX_chekad45.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad45.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad45.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX53
@@ -719,7 +719,7 @@ namespace Bravara
             this.textboxX_chekad46.Name = "textboxX_chekad46";
             this.textboxX_chekad46.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad46.TabIndex = 353;
-            this.textboxX_chekad46.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad46.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad46.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX54
@@ -751,7 +751,7 @@ namespace Bravara
             this.textboxX_chekad47.Name = "textboxX_chekad47";
             this.textboxX_chekad47.Size = new System.Drawing.Size(42, 20);
             this.textboxX_chekad47.TabIndex = 350;
-            this.textboxX_chekad47.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad47.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad47.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX56
@@ -773,7 +773,7 @@ namespace Bravara
             this.textboxX_chekad48.Name = "textboxX_chekad48";
             this.textboxX_chekad48.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad48.TabIndex = 348;
-            this.textboxX_chekad48.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad48.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad48.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX57
@@ -795,7 +795,7 @@ namespace Bravara
             this.textboxX_chekad49.Name = "textboxX_chekad49";
             this.textboxX_chekad49.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad49.TabIndex = 346;
-            this.textboxX_chekad49.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad49.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad49.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // checkBoxX1
@@ -828,7 +828,7 @@ namespace Bravara
             this.textboxX_chekad50.Name = "textboxX_chekad50";
             this.textboxX_chekad50.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad50.TabIndex = 343;
-            this.textboxX_chekad50.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad50.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad50.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad51
@@ -840,7 +840,7 @@ namespace Bravara
             this.textboxX_chekad51.Name = "textboxX_chekad51";
             this.textboxX_chekad51.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad51.TabIndex = 342;
-            this.textboxX_chekad51.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad51.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad51.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX59
@@ -862,7 +862,7 @@ namespace Bravara
             this.textboxX_chekad53.Name = "textboxX_chekad53";
             this.textboxX_chekad53.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad53.TabIndex = 338;
-            this.textboxX_chekad53.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.textboxX_chekad53.TypeAll = fensaro.TypeAll.Nothing;
             this.textboxX_chekad53.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX61

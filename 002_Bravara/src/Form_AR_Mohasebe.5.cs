@@ -129,7 +129,7 @@ namespace Bravara
 			textboxX_fensaro151.Name = "textboxX_fensaro151";
 			textboxX_fensaro151.Size = new Size(272, 20);
 			textboxX_fensaro151.TabIndex = 509;
-			textboxX_fensaro151.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro151.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro151.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX164.AutoSize = true;
 			labelX164.BackColor = Color.Transparent;
@@ -166,7 +166,7 @@ namespace Bravara
 			textboxX_fensaro152.Name = "textboxX_fensaro152";
 			textboxX_fensaro152.Size = new Size(105, 20);
 			textboxX_fensaro152.TabIndex = 510;
-			textboxX_fensaro152.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro152.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro152.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro153.Border.Class = "TextBoxBorder";
 			textboxX_fensaro153.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -175,7 +175,7 @@ namespace Bravara
 			textboxX_fensaro153.Name = "textboxX_fensaro153";
 			textboxX_fensaro153.Size = new Size(42, 20);
 			textboxX_fensaro153.TabIndex = 507;
-			textboxX_fensaro153.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro153.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro153.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX175.AutoSize = true;
 			labelX175.BackColor = Color.Transparent;
@@ -191,7 +191,7 @@ namespace Bravara
 			textboxX_fensaro154.Name = "textboxX_fensaro154";
 			textboxX_fensaro154.Size = new Size(272, 20);
 			textboxX_fensaro154.TabIndex = 505;
-			textboxX_fensaro154.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro154.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro154.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX176.AutoSize = true;
 			labelX176.BackColor = Color.Transparent;
@@ -214,7 +214,7 @@ namespace Bravara
 			textboxX_fensaro155.Name = "textboxX_fensaro155";
 			textboxX_fensaro155.Size = new Size(105, 20);
 			textboxX_fensaro155.TabIndex = 502;
-			textboxX_fensaro155.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro155.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro155.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro156.Border.Class = "TextBoxBorder";
 			textboxX_fensaro156.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -223,7 +223,7 @@ namespace Bravara
 			textboxX_fensaro156.Name = "textboxX_fensaro156";
 			textboxX_fensaro156.Size = new Size(105, 20);
 			textboxX_fensaro156.TabIndex = 501;
-			textboxX_fensaro156.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro156.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro156.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX178.AutoSize = true;
 			labelX178.BackColor = Color.Transparent;
@@ -247,7 +247,7 @@ namespace Bravara
 			textboxX_fensaro157.Name = "textboxX_fensaro157";
 			textboxX_fensaro157.Size = new Size(783, 20);
 			textboxX_fensaro157.TabIndex = 498;
-			textboxX_fensaro157.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro157.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro157.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX180.AutoSize = true;
 			labelX180.BackColor = Color.Transparent;
@@ -279,7 +279,7 @@ namespace Bravara
 			textboxX_fensaro158.Name = "textboxX_fensaro158";
 			textboxX_fensaro158.Size = new Size(92, 20);
 			textboxX_fensaro158.TabIndex = 494;
-			textboxX_fensaro158.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro158.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro158.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro159.Border.Class = "TextBoxBorder";
 			textboxX_fensaro159.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -288,7 +288,7 @@ namespace Bravara
 			textboxX_fensaro159.Name = "textboxX_fensaro159";
 			textboxX_fensaro159.Size = new Size(272, 20);
 			textboxX_fensaro159.TabIndex = 492;
-			textboxX_fensaro159.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro159.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro159.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			checkBoxX8.AutoSize = true;
 			checkBoxX8.BackColor = Color.Transparent;
@@ -305,7 +305,7 @@ namespace Bravara
 			textboxX_fensaro161.Name = "textboxX_fensaro161";
 			textboxX_fensaro161.Size = new Size(92, 20);
 			textboxX_fensaro161.TabIndex = 487;
-			textboxX_fensaro161.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro161.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro161.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro162.Border.Class = "TextBoxBorder";
 			textboxX_fensaro162.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -314,7 +314,7 @@ namespace Bravara
 			textboxX_fensaro162.Name = "textboxX_fensaro162";
 			textboxX_fensaro162.Size = new Size(313, 20);
 			textboxX_fensaro162.TabIndex = 485;
-			textboxX_fensaro162.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro162.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro162.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			tabItem12.AttachedControl = tabControlPanel12;
 			tabItem12.Name = "tabItem12";
@@ -380,7 +380,7 @@ namespace Bravara
 			textboxX_fensaro176.Name = "textboxX_fensaro176";
 			textboxX_fensaro176.Size = new Size(105, 20);
 			textboxX_fensaro176.TabIndex = 564;
-			textboxX_fensaro176.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro176.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro176.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro177.Border.Class = "TextBoxBorder";
 			textboxX_fensaro177.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -389,7 +389,7 @@ namespace Bravara
 			textboxX_fensaro177.Name = "textboxX_fensaro177";
 			textboxX_fensaro177.Size = new Size(42, 20);
 			textboxX_fensaro177.TabIndex = 563;
-			textboxX_fensaro177.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro177.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro177.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX197.AutoSize = true;
 			labelX197.BackColor = Color.Transparent;
@@ -405,7 +405,7 @@ namespace Bravara
 			textboxX_fensaro178.Name = "textboxX_fensaro178";
 			textboxX_fensaro178.Size = new Size(272, 20);
 			textboxX_fensaro178.TabIndex = 561;
-			textboxX_fensaro178.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro178.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro178.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX198.AutoSize = true;
 			labelX198.BackColor = Color.Transparent;
@@ -421,7 +421,7 @@ namespace Bravara
 			textboxX_fensaro179.Name = "textboxX_fensaro179";
 			textboxX_fensaro179.Size = new Size(105, 20);
 			textboxX_fensaro179.TabIndex = 558;
-			textboxX_fensaro179.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro179.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro179.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX200.AutoSize = true;
 			labelX200.BackColor = Color.Transparent;
@@ -445,7 +445,7 @@ namespace Bravara
 			textboxX_fensaro181.Name = "textboxX_fensaro181";
 			textboxX_fensaro181.Size = new Size(783, 20);
 			textboxX_fensaro181.TabIndex = 554;
-			textboxX_fensaro181.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro181.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro181.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX202.AutoSize = true;
 			labelX202.BackColor = Color.Transparent;
@@ -477,7 +477,7 @@ namespace Bravara
 			textboxX_fensaro182.Name = "textboxX_fensaro182";
 			textboxX_fensaro182.Size = new Size(105, 20);
 			textboxX_fensaro182.TabIndex = 550;
-			textboxX_fensaro182.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro182.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro182.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro183.Border.Class = "TextBoxBorder";
 			textboxX_fensaro183.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -486,7 +486,7 @@ namespace Bravara
 			textboxX_fensaro183.Name = "textboxX_fensaro183";
 			textboxX_fensaro183.Size = new Size(272, 20);
 			textboxX_fensaro183.TabIndex = 548;
-			textboxX_fensaro183.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro183.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro183.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			checkBoxX10.AutoSize = true;
 			checkBoxX10.BackColor = Color.Transparent;
@@ -503,7 +503,7 @@ namespace Bravara
 			textboxX_fensaro184.Name = "textboxX_fensaro184";
 			textboxX_fensaro184.Size = new Size(105, 20);
 			textboxX_fensaro184.TabIndex = 545;
-			textboxX_fensaro184.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro184.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro184.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro185.Border.Class = "TextBoxBorder";
 			textboxX_fensaro185.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -512,7 +512,7 @@ namespace Bravara
 			textboxX_fensaro185.Name = "textboxX_fensaro185";
 			textboxX_fensaro185.Size = new Size(313, 20);
 			textboxX_fensaro185.TabIndex = 543;
-			textboxX_fensaro185.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro185.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro185.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			tabItem14.AttachedControl = tabControlPanel14;
 			tabItem14.Name = "tabItem14";
@@ -570,7 +570,7 @@ namespace Bravara
 			textboxX_fensaro173.Name = "textboxX_fensaro173";
 			textboxX_fensaro173.Size = new Size(105, 20);
 			textboxX_fensaro173.TabIndex = 541;
-			textboxX_fensaro173.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro173.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro173.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX174.AutoSize = true;
 			labelX174.BackColor = Color.Transparent;
@@ -586,7 +586,7 @@ namespace Bravara
 			textboxX_fensaro160.Name = "textboxX_fensaro160";
 			textboxX_fensaro160.Size = new Size(105, 20);
 			textboxX_fensaro160.TabIndex = 539;
-			textboxX_fensaro160.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro160.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro160.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			comboBoxEx21.Anchor = AnchorStyles.None;
 			comboBoxEx21.DisplayMember = "Text";
@@ -651,7 +651,7 @@ namespace Bravara
 			textboxX_fensaro163.Name = "textboxX_fensaro163";
 			textboxX_fensaro163.Size = new Size(105, 20);
 			textboxX_fensaro163.TabIndex = 536;
-			textboxX_fensaro163.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro163.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro163.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			textboxX_fensaro164.Border.Class = "TextBoxBorder";
 			textboxX_fensaro164.FocusHighlightColor = Color.FromArgb(255, 255, 192);
@@ -660,7 +660,7 @@ namespace Bravara
 			textboxX_fensaro164.Name = "textboxX_fensaro164";
 			textboxX_fensaro164.Size = new Size(42, 20);
 			textboxX_fensaro164.TabIndex = 533;
-			textboxX_fensaro164.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro164.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro164.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX184.AutoSize = true;
 			labelX184.BackColor = Color.Transparent;
@@ -676,7 +676,7 @@ namespace Bravara
 			textboxX_fensaro165.Name = "textboxX_fensaro165";
 			textboxX_fensaro165.Size = new Size(272, 20);
 			textboxX_fensaro165.TabIndex = 531;
-			textboxX_fensaro165.TypeAll = default(FensaroTextbox.TypeAll);
+			textboxX_fensaro165.TypeAll = default(fensaro.TypeAll);
 			textboxX_fensaro165.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
 			labelX185.AutoSize = true;
 			labelX185.BackColor = Color.Transparent;

@@ -6,7 +6,7 @@ namespace Bravara
     {
         private void InitializeComponentPart11()
         {
-            this.textboxX_fensaro55.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro55.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro55.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX63
@@ -28,7 +28,7 @@ namespace Bravara
             this.textboxX_fensaro56.Name = "textboxX_fensaro56";
             this.textboxX_fensaro56.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro56.TabIndex = 332;
-            this.textboxX_fensaro56.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro56.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro56.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX64
@@ -50,7 +50,7 @@ namespace Bravara
             this.textboxX_fensaro57.Name = "textboxX_fensaro57";
             this.textboxX_fensaro57.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro57.TabIndex = 330;
-            this.textboxX_fensaro57.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro57.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro57.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX65
@@ -129,7 +129,7 @@ namespace Bravara
             this.textboxX_fensaro58.Name = "textboxX_fensaro58";
             this.textboxX_fensaro58.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro58.TabIndex = 325;
-            this.textboxX_fensaro58.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro58.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro58.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro59
@@ -141,7 +141,7 @@ namespace Bravara
             this.textboxX_fensaro59.Name = "textboxX_fensaro59";
             this.textboxX_fensaro59.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro59.TabIndex = 324;
-            this.textboxX_fensaro59.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro59.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro59.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX68
@@ -219,7 +219,7 @@ namespace Bravara
             this.textboxX_fensaro60.Name = "textboxX_fensaro60";
             this.textboxX_fensaro60.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro60.TabIndex = 319;
-            this.textboxX_fensaro60.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro60.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro60.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // comboBoxEx10
@@ -350,7 +350,7 @@ namespace Bravara
             this.textboxX_fensaro61.Name = "textboxX_fensaro61";
             this.textboxX_fensaro61.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro61.TabIndex = 314;
-            this.textboxX_fensaro61.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro61.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro61.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX73
@@ -372,7 +372,7 @@ namespace Bravara
             this.textboxX_fensaro62.Name = "textboxX_fensaro62";
             this.textboxX_fensaro62.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro62.TabIndex = 312;
-            this.textboxX_fensaro62.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro62.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro62.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX74
@@ -394,7 +394,7 @@ namespace Bravara
             this.textboxX_fensaro63.Name = "textboxX_fensaro63";
             this.textboxX_fensaro63.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro63.TabIndex = 310;
-            this.textboxX_fensaro63.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro63.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro63.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX75
@@ -416,7 +416,7 @@ namespace Bravara
             this.textboxX_fensaro64.Name = "textboxX_fensaro64";
             this.textboxX_fensaro64.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro64.TabIndex = 308;
-            this.textboxX_fensaro64.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro64.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro64.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX76
@@ -438,7 +438,7 @@ namespace Bravara
             this.textboxX_fensaro65.Name = "textboxX_fensaro65";
             this.textboxX_fensaro65.Size = new System.Drawing.Size(72, 20);
             this.textboxX_fensaro65.TabIndex = 306;
-            this.textboxX_fensaro65.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro65.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro65.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX77
@@ -460,7 +460,7 @@ namespace Bravara
             this.textboxX_fensaro66.Name = "textboxX_fensaro66";
             this.textboxX_fensaro66.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro66.TabIndex = 304;
-            this.textboxX_fensaro66.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro66.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro66.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem6
@@ -564,7 +564,7 @@ namespace Bravara
             this.textboxX_fensaro42.Name = "textboxX_fensaro42";
             this.textboxX_fensaro42.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro42.TabIndex = 302;
-            this.textboxX_fensaro42.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro42.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro42.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro34
@@ -576,7 +576,7 @@ namespace Bravara
             this.textboxX_fensaro34.Name = "textboxX_fensaro34";
             this.textboxX_fensaro34.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro34.TabIndex = 301;
-            this.textboxX_fensaro34.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro34.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro34.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX40
@@ -598,7 +598,7 @@ namespace Bravara
             this.textboxX_fensaro33.Name = "textboxX_fensaro33";
             this.textboxX_fensaro33.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro33.TabIndex = 299;
-            this.textboxX_fensaro33.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro33.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro33.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX39
@@ -620,7 +620,7 @@ namespace Bravara
             this.textboxX_fensaro27.Name = "textboxX_fensaro27";
             this.textboxX_fensaro27.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro27.TabIndex = 297;
-            this.textboxX_fensaro27.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro27.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro27.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX32
@@ -652,7 +652,7 @@ namespace Bravara
             this.textboxX_fensaro26.Name = "textboxX_fensaro26";
             this.textboxX_fensaro26.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro26.TabIndex = 294;
-            this.textboxX_fensaro26.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro26.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro26.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro26.TextChanged += new System.EventHandler(this.textboxX_fensaro26_TextChanged);
             // 
@@ -675,7 +675,7 @@ namespace Bravara
             this.textboxX_fensaro25.Name = "textboxX_fensaro25";
             this.textboxX_fensaro25.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro25.TabIndex = 292;
-            this.textboxX_fensaro25.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro25.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro25.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX29
@@ -697,7 +697,7 @@ namespace Bravara
             this.textboxX_fensaro24.Name = "textboxX_fensaro24";
             this.textboxX_fensaro24.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro24.TabIndex = 290;
-            this.textboxX_fensaro24.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro24.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro24.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // checkBoxX2
@@ -730,7 +730,7 @@ namespace Bravara
             this.textboxX_fensaro23.Name = "textboxX_fensaro23";
             this.textboxX_fensaro23.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro23.TabIndex = 287;
-            this.textboxX_fensaro23.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro23.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro23.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro22
@@ -742,7 +742,7 @@ namespace Bravara
             this.textboxX_fensaro22.Name = "textboxX_fensaro22";
             this.textboxX_fensaro22.Size = new System.Drawing.Size(219, 20);
             this.textboxX_fensaro22.TabIndex = 286;
-            this.textboxX_fensaro22.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro22.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro22.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX27
@@ -764,7 +764,7 @@ namespace Bravara
             this.textboxX_fensaro21.Name = "textboxX_fensaro21";
             this.textboxX_fensaro21.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro21.TabIndex = 284;
-            this.textboxX_fensaro21.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro21.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro21.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX26
@@ -786,7 +786,7 @@ namespace Bravara
             this.textboxX_fensaro20.Name = "textboxX_fensaro20";
             this.textboxX_fensaro20.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro20.TabIndex = 282;
-            this.textboxX_fensaro20.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro20.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX25
@@ -808,7 +808,7 @@ namespace Bravara
             this.textboxX_fensaro19.Name = "textboxX_fensaro19";
             this.textboxX_fensaro19.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro19.TabIndex = 280;
-            this.textboxX_fensaro19.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro19.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX24
@@ -830,7 +830,7 @@ namespace Bravara
             this.textboxX_fensaro16.Name = "textboxX_fensaro16";
             this.textboxX_fensaro16.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro16.TabIndex = 278;
-            this.textboxX_fensaro16.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro16.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX21
@@ -852,7 +852,7 @@ namespace Bravara
             this.textboxX_fensaro17.Name = "textboxX_fensaro17";
             this.textboxX_fensaro17.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro17.TabIndex = 276;
-            this.textboxX_fensaro17.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro17.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro17.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX22
@@ -874,7 +874,7 @@ namespace Bravara
             this.textboxX_fensaro18.Name = "textboxX_fensaro18";
             this.textboxX_fensaro18.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro18.TabIndex = 274;
-            this.textboxX_fensaro18.TypeAll = FensaroTextbox.TypeAll.Double;
+            this.textboxX_fensaro18.TypeAll = fensaro.TypeAll.Double;
             this.textboxX_fensaro18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX23

@@ -28,7 +28,7 @@ namespace Bravara
             textboxX_fensaro166.Name = "textboxX_fensaro166";
             textboxX_fensaro166.Size = new System.Drawing.Size(105, 20);
             textboxX_fensaro166.TabIndex = 528;
-            textboxX_fensaro166.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro166.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro166.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             labelX187.AutoSize = true;
             labelX187.BackColor = System.Drawing.Color.Transparent;
@@ -54,7 +54,7 @@ namespace Bravara
             textboxX_fensaro168.Name = "textboxX_fensaro168";
             textboxX_fensaro168.Size = new System.Drawing.Size(783, 20);
             textboxX_fensaro168.TabIndex = 524;
-            textboxX_fensaro168.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro168.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro168.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             labelX189.AutoSize = true;
             labelX189.BackColor = System.Drawing.Color.Transparent;
@@ -86,7 +86,7 @@ namespace Bravara
             textboxX_fensaro169.Name = "textboxX_fensaro169";
             textboxX_fensaro169.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro169.TabIndex = 520;
-            textboxX_fensaro169.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro169.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro169.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             textboxX_fensaro170.Border.Class = "TextBoxBorder";
             textboxX_fensaro170.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -95,7 +95,7 @@ namespace Bravara
             textboxX_fensaro170.Name = "textboxX_fensaro170";
             textboxX_fensaro170.Size = new System.Drawing.Size(272, 20);
             textboxX_fensaro170.TabIndex = 518;
-            textboxX_fensaro170.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro170.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro170.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             checkBoxX9.AutoSize = true;
             checkBoxX9.BackColor = System.Drawing.Color.Transparent;
@@ -112,7 +112,7 @@ namespace Bravara
             textboxX_fensaro171.Name = "textboxX_fensaro171";
             textboxX_fensaro171.Size = new System.Drawing.Size(92, 20);
             textboxX_fensaro171.TabIndex = 515;
-            textboxX_fensaro171.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro171.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro171.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             textboxX_fensaro172.Border.Class = "TextBoxBorder";
             textboxX_fensaro172.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -121,7 +121,7 @@ namespace Bravara
             textboxX_fensaro172.Name = "textboxX_fensaro172";
             textboxX_fensaro172.Size = new System.Drawing.Size(313, 20);
             textboxX_fensaro172.TabIndex = 513;
-            textboxX_fensaro172.TypeAll = FensaroTextbox.TypeAll.Any;
+            textboxX_fensaro172.TypeAll = fensaro.TypeAll.Any;
             textboxX_fensaro172.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.tabItem13.AttachedControl = this.tabControlPanel13;
             this.tabItem13.Name = "tabItem13";
@@ -213,7 +213,7 @@ namespace Bravara
             this.textboxX_fensaro3.Name = "textboxX_fensaro3";
             this.textboxX_fensaro3.Size = new System.Drawing.Size(85, 20);
             this.textboxX_fensaro3.TabIndex = 243;
-            this.textboxX_fensaro3.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro3.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.buttonX1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton;
             this.buttonX1.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb;
@@ -238,7 +238,7 @@ namespace Bravara
             this.textboxX_fensaro5.Name = "textboxX_fensaro5";
             this.textboxX_fensaro5.Size = new System.Drawing.Size(85, 20);
             this.textboxX_fensaro5.TabIndex = 240;
-            this.textboxX_fensaro5.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro5.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro1.Border.Class = "TextBoxBorder";
             this.textboxX_fensaro1.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -247,7 +247,7 @@ namespace Bravara
             this.textboxX_fensaro1.Name = "textboxX_fensaro1";
             this.textboxX_fensaro1.Size = new System.Drawing.Size(520, 20);
             this.textboxX_fensaro1.TabIndex = 239;
-            this.textboxX_fensaro1.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro1.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX3.AutoSize = true;
             this.labelX3.BackColor = System.Drawing.Color.Transparent;
@@ -279,7 +279,7 @@ namespace Bravara
             this.TextBoxX1.Name = "TextBoxX1";
             this.TextBoxX1.Size = new System.Drawing.Size(474, 20);
             this.TextBoxX1.TabIndex = 235;
-            this.TextBoxX1.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.TextBoxX1.TypeAll = fensaro.TypeAll.Any;
             this.TextBoxX1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TextBoxX1.WatermarkText = "انتخاب با F1";
             this.labelX4.AutoSize = true;
@@ -296,7 +296,7 @@ namespace Bravara
             this.textboxX_fensaro4.Name = "textboxX_fensaro4";
             this.textboxX_fensaro4.Size = new System.Drawing.Size(85, 20);
             this.textboxX_fensaro4.TabIndex = 232;
-            this.textboxX_fensaro4.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro4.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX2.AutoSize = true;
             this.labelX2.BackColor = System.Drawing.Color.Transparent;
@@ -312,7 +312,7 @@ namespace Bravara
             this.textboxX_fensaro2.Name = "textboxX_fensaro2";
             this.textboxX_fensaro2.Size = new System.Drawing.Size(85, 20);
             this.textboxX_fensaro2.TabIndex = 230;
-            this.textboxX_fensaro2.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro2.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.tabItem1.AttachedControl = this.tabControlPanel1;
             this.tabItem1.Name = "tabItem1";
@@ -371,7 +371,7 @@ namespace Bravara
             this.textboxX_fensaro234.Name = "textboxX_fensaro234";
             this.textboxX_fensaro234.Size = new System.Drawing.Size(124, 20);
             this.textboxX_fensaro234.TabIndex = 678;
-            this.textboxX_fensaro234.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro234.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro234.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX248.AutoSize = true;
             this.labelX248.BackColor = System.Drawing.Color.Transparent;
@@ -387,7 +387,7 @@ namespace Bravara
             this.textboxX_fensaro235.Name = "textboxX_fensaro235";
             this.textboxX_fensaro235.Size = new System.Drawing.Size(106, 20);
             this.textboxX_fensaro235.TabIndex = 676;
-            this.textboxX_fensaro235.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro235.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro235.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro236.Border.Class = "TextBoxBorder";
             this.textboxX_fensaro236.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -396,7 +396,7 @@ namespace Bravara
             this.textboxX_fensaro236.Name = "textboxX_fensaro236";
             this.textboxX_fensaro236.Size = new System.Drawing.Size(124, 20);
             this.textboxX_fensaro236.TabIndex = 674;
-            this.textboxX_fensaro236.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro236.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro236.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro241.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.textboxX_fensaro241.Border.Class = "TextBoxBorder";
@@ -406,7 +406,7 @@ namespace Bravara
             this.textboxX_fensaro241.Name = "textboxX_fensaro241";
             this.textboxX_fensaro241.Size = new System.Drawing.Size(124, 20);
             this.textboxX_fensaro241.TabIndex = 666;
-            this.textboxX_fensaro241.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro241.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro241.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX254.Anchor = System.Windows.Forms.AnchorStyles.None;
             this.labelX254.AutoSize = true;
@@ -423,7 +423,7 @@ namespace Bravara
             this.textboxX_fensaro242.Name = "textboxX_fensaro242";
             this.textboxX_fensaro242.Size = new System.Drawing.Size(243, 20);
             this.textboxX_fensaro242.TabIndex = 663;
-            this.textboxX_fensaro242.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro242.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro242.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro243.Border.Class = "TextBoxBorder";
             this.textboxX_fensaro243.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -432,7 +432,7 @@ namespace Bravara
             this.textboxX_fensaro243.Name = "textboxX_fensaro243";
             this.textboxX_fensaro243.Size = new System.Drawing.Size(71, 20);
             this.textboxX_fensaro243.TabIndex = 661;
-            this.textboxX_fensaro243.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro243.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro243.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro243.WatermarkText = "انتخاب با F1";
             this.labelX256.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -464,7 +464,7 @@ namespace Bravara
             this.textboxX_fensaro244.Name = "textboxX_fensaro244";
             this.textboxX_fensaro244.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro244.TabIndex = 659;
-            this.textboxX_fensaro244.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro244.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro244.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.textboxX_fensaro245.Border.Class = "TextBoxBorder";
             this.textboxX_fensaro245.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
@@ -473,7 +473,7 @@ namespace Bravara
             this.textboxX_fensaro245.Name = "textboxX_fensaro245";
             this.textboxX_fensaro245.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro245.TabIndex = 658;
-            this.textboxX_fensaro245.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro245.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro245.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX259.AutoSize = true;
             this.labelX259.BackColor = System.Drawing.Color.Transparent;
@@ -489,7 +489,7 @@ namespace Bravara
             this.textboxX_fensaro246.Name = "textboxX_fensaro246";
             this.textboxX_fensaro246.Size = new System.Drawing.Size(124, 20);
             this.textboxX_fensaro246.TabIndex = 656;
-            this.textboxX_fensaro246.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro246.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro246.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX260.AutoSize = true;
             this.labelX260.BackColor = System.Drawing.Color.Transparent;
@@ -505,7 +505,7 @@ namespace Bravara
             this.textboxX_fensaro247.Name = "textboxX_fensaro247";
             this.textboxX_fensaro247.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro247.TabIndex = 654;
-            this.textboxX_fensaro247.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro247.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro247.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX261.AutoSize = true;
             this.labelX261.BackColor = System.Drawing.Color.Transparent;
@@ -529,7 +529,7 @@ namespace Bravara
             this.textboxX_fensaro248.Name = "textboxX_fensaro248";
             this.textboxX_fensaro248.Size = new System.Drawing.Size(778, 20);
             this.textboxX_fensaro248.TabIndex = 651;
-            this.textboxX_fensaro248.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro248.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro248.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.labelX263.AutoSize = true;
             this.labelX263.BackColor = System.Drawing.Color.Transparent;
@@ -561,7 +561,7 @@ namespace Bravara
             this.textboxX_fensaro249.Name = "textboxX_fensaro249";
             this.textboxX_fensaro249.Size = new System.Drawing.Size(313, 20);
             this.textboxX_fensaro249.TabIndex = 646;
-            this.textboxX_fensaro249.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro249.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro249.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.checkBoxX16.AutoSize = true;
             this.checkBoxX16.BackColor = System.Drawing.Color.Transparent;
@@ -578,7 +578,7 @@ namespace Bravara
             this.textboxX_fensaro250.Name = "textboxX_fensaro250";
             this.textboxX_fensaro250.Size = new System.Drawing.Size(124, 20);
             this.textboxX_fensaro250.TabIndex = 643;
-            this.textboxX_fensaro250.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.textboxX_fensaro250.TypeAll = fensaro.TypeAll.Any;
             this.textboxX_fensaro250.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.tabItem19.AttachedControl = this.tabControlPanel20;
             this.tabItem19.Name = "tabItem19";

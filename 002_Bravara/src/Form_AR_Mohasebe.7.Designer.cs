@@ -2,7 +2,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using FensaroEshterakDBDataSetTableAdapters;
 using FensaroTamasDataSetTableAdapters;
 

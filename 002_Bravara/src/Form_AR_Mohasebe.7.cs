@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 using System.Drawing;
 using System.Windows.Forms;
-using ChekadTextbox;
+using fensaro;
 
 namespace Bravara
 {
@@ -13,7 +13,7 @@ namespace Bravara
         void InitializeComponentPart9() {
             this.textboxX_chekad95.Size = new System.Drawing.Size(392, 20);
             this.textboxX_chekad95.TabIndex = 304;
-            this.textboxX_chekad95.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad95.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad95.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // tabItem7
             this.tabItem7.AttachedControl = this.tabControlPanel7;
@@ -77,7 +77,7 @@ namespace Bravara
             this.textboxX_chekad111.Name = "textboxX_chekad111";
             this.textboxX_chekad111.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad111.TabIndex = 405;
-            this.textboxX_chekad111.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad111.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad111.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad110
             this.textboxX_chekad110.Border.Class = "TextBoxBorder";
@@ -87,7 +87,7 @@ namespace Bravara
             this.textboxX_chekad110.Name = "textboxX_chekad110";
             this.textboxX_chekad110.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad110.TabIndex = 404;
-            this.textboxX_chekad110.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad110.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad110.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX126
             this.labelX126.AutoSize = true;
@@ -123,7 +123,7 @@ namespace Bravara
             this.textboxX_chekad100.Name = "textboxX_chekad100";
             this.textboxX_chekad100.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad100.TabIndex = 400;
-            this.textboxX_chekad100.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad100.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad100.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX116
             this.labelX116.AutoSize = true;
@@ -141,7 +141,7 @@ namespace Bravara
             this.textboxX_chekad101.Name = "textboxX_chekad101";
             this.textboxX_chekad101.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad101.TabIndex = 398;
-            this.textboxX_chekad101.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad101.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad101.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad102
             this.textboxX_chekad102.Border.Class = "TextBoxBorder";
@@ -151,7 +151,7 @@ namespace Bravara
             this.textboxX_chekad102.Name = "textboxX_chekad102";
             this.textboxX_chekad102.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad102.TabIndex = 397;
-            this.textboxX_chekad102.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad102.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad102.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX117
             this.labelX117.AutoSize = true;
@@ -169,7 +169,7 @@ namespace Bravara
             this.textboxX_chekad103.Name = "textboxX_chekad103";
             this.textboxX_chekad103.Size = new System.Drawing.Size(42, 20);
             this.textboxX_chekad103.TabIndex = 395;
-            this.textboxX_chekad103.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad103.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad103.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX118
             this.labelX118.AutoSize = true;
@@ -187,7 +187,7 @@ namespace Bravara
             this.textboxX_chekad104.Name = "textboxX_chekad104";
             this.textboxX_chekad104.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad104.TabIndex = 393;
-            this.textboxX_chekad104.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad104.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad104.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX119
             this.labelX119.AutoSize = true;
@@ -222,7 +222,7 @@ namespace Bravara
             this.textboxX_chekad105.Name = "textboxX_chekad105";
             this.textboxX_chekad105.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad105.TabIndex = 389;
-            this.textboxX_chekad105.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad105.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad105.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad106
             this.textboxX_chekad106.Border.Class = "TextBoxBorder";
@@ -232,7 +232,7 @@ namespace Bravara
             this.textboxX_chekad106.Name = "textboxX_chekad106";
             this.textboxX_chekad106.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad106.TabIndex = 388;
-            this.textboxX_chekad106.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad106.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad106.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX121
             this.labelX121.AutoSize = true;
@@ -259,7 +259,7 @@ namespace Bravara
             this.textboxX_chekad107.Name = "textboxX_chekad107";
             this.textboxX_chekad107.Size = new System.Drawing.Size(783, 20);
             this.textboxX_chekad107.TabIndex = 385;
-            this.textboxX_chekad107.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad107.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad107.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX123
             this.labelX123.AutoSize = true;
@@ -285,7 +285,7 @@ namespace Bravara
             this.textboxX_chekad108.Name = "textboxX_chekad108";
             this.textboxX_chekad108.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad108.TabIndex = 382;
-            this.textboxX_chekad108.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad108.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad108.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX125
             this.labelX125.AutoSize = true;
@@ -303,7 +303,7 @@ namespace Bravara
             this.textboxX_chekad109.Name = "textboxX_chekad109";
             this.textboxX_chekad109.Size = new System.Drawing.Size(392, 20);
             this.textboxX_chekad109.TabIndex = 380;
-            this.textboxX_chekad109.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad109.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad109.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // tabItem8
             this.tabItem8.AttachedControl = this.tabControlPanel8;
@@ -366,7 +366,7 @@ namespace Bravara
             this.textboxX_chekad120.Name = "textboxX_chekad120";
             this.textboxX_chekad120.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad120.TabIndex = 418;
-            this.textboxX_chekad120.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad120.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad120.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad121
             this.textboxX_chekad121.Border.Class = "TextBoxBorder";
@@ -376,7 +376,7 @@ namespace Bravara
             this.textboxX_chekad121.Name = "textboxX_chekad121";
             this.textboxX_chekad121.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad121.TabIndex = 417;
-            this.textboxX_chekad121.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad121.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad121.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX137
             this.labelX137.AutoSize = true;
@@ -394,7 +394,7 @@ namespace Bravara
             this.textboxX_chekad122.Name = "textboxX_chekad122";
             this.textboxX_chekad122.Size = new System.Drawing.Size(42, 20);
             this.textboxX_chekad122.TabIndex = 415;
-            this.textboxX_chekad122.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad122.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad122.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX138
             this.labelX138.AutoSize = true;
@@ -412,7 +412,7 @@ namespace Bravara
             this.textboxX_chekad123.Name = "textboxX_chekad123";
             this.textboxX_chekad123.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad123.TabIndex = 413;
-            this.textboxX_chekad123.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad123.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad123.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX139
             this.labelX139.AutoSize = true;
@@ -438,7 +438,7 @@ namespace Bravara
             this.textboxX_chekad124.Name = "textboxX_chekad124";
             this.textboxX_chekad124.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad124.TabIndex = 410;
-            this.textboxX_chekad124.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad124.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad124.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad125
             this.textboxX_chekad125.Border.Class = "TextBoxBorder";
@@ -448,7 +448,7 @@ namespace Bravara
             this.textboxX_chekad125.Name = "textboxX_chekad125";
             this.textboxX_chekad125.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad125.TabIndex = 409;
-            this.textboxX_chekad125.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad125.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad125.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX141
             this.labelX141.AutoSize = true;
@@ -475,7 +475,7 @@ namespace Bravara
             this.textboxX_chekad126.Name = "textboxX_chekad126";
             this.textboxX_chekad126.Size = new System.Drawing.Size(783, 20);
             this.textboxX_chekad126.TabIndex = 406;
-            this.textboxX_chekad126.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad126.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad126.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX136
             this.labelX136.AutoSize = true;
@@ -493,7 +493,7 @@ namespace Bravara
             this.textboxX_chekad118.Name = "textboxX_chekad118";
             this.textboxX_chekad118.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad118.TabIndex = 400;
-            this.textboxX_chekad118.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad118.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad118.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad119
             this.textboxX_chekad119.Border.Class = "TextBoxBorder";
@@ -503,7 +503,7 @@ namespace Bravara
             this.textboxX_chekad119.Name = "textboxX_chekad119";
             this.textboxX_chekad119.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad119.TabIndex = 399;
-            this.textboxX_chekad119.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad119.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad119.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX135
             this.labelX135.AutoSize = true;
@@ -539,7 +539,7 @@ namespace Bravara
             this.textboxX_chekad112.Name = "textboxX_chekad112";
             this.textboxX_chekad112.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad112.TabIndex = 395;
-            this.textboxX_chekad112.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad112.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad112.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX128
             this.labelX128.AutoSize = true;
@@ -557,7 +557,7 @@ namespace Bravara
             this.textboxX_chekad113.Name = "textboxX_chekad113";
             this.textboxX_chekad113.Size = new System.Drawing.Size(219, 20);
             this.textboxX_chekad113.TabIndex = 393;
-            this.textboxX_chekad113.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad113.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad113.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // textboxX_chekad114
             this.textboxX_chekad114.Border.Class = "TextBoxBorder";
@@ -567,7 +567,7 @@ namespace Bravara
             this.textboxX_chekad114.Name = "textboxX_chekad114";
             this.textboxX_chekad114.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad114.TabIndex = 392;
-            this.textboxX_chekad114.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad114.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad114.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX129
             this.labelX129.AutoSize = true;
@@ -585,7 +585,7 @@ namespace Bravara
             this.textboxX_chekad115.Name = "textboxX_chekad115";
             this.textboxX_chekad115.Size = new System.Drawing.Size(105, 20);
             this.textboxX_chekad115.TabIndex = 390;
-            this.textboxX_chekad115.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad115.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad115.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX130
             this.labelX130.AutoSize = true;
@@ -689,7 +689,7 @@ namespace Bravara
             this.textboxX_chekad116.Name = "textboxX_chekad116";
             this.textboxX_chekad116.Size = new System.Drawing.Size(72, 20);
             this.textboxX_chekad116.TabIndex = 382;
-            this.textboxX_chekad116.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad116.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad116.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX134
             this.labelX134.AutoSize = true;
@@ -707,7 +707,7 @@ namespace Bravara
             this.textboxX_chekad117.Name = "textboxX_chekad117";
             this.textboxX_chekad117.Size = new System.Drawing.Size(392, 20);
             this.textboxX_chekad117.TabIndex = 380;
-            this.textboxX_chekad117.TypeAll = ChekadTextbox.TypeAll.AllConvertNumberFC7;
+            this.textboxX_chekad117.TypeAll = fensaro.TypeAll.AllConvertNumberFC7;
             this.textboxX_chekad117.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // tabItem9
             this.tabItem9.AttachedControl = this.tabControlPanel9;

@@ -6,7 +6,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Janus.Windows.GridEX.EditControls;
-using FensaroTextbox;
+using fensaro;
 
 using Janus.Windows.UI.StatusBar;
 using System.Drawing.Drawing2D;
@@ -86,7 +86,7 @@ namespace Bravara
             this.textboxX_fensaro15.Name = "textboxX_fensaro15";
             this.textboxX_fensaro15.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro15.TabIndex = 269;
-            this.textboxX_fensaro15.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro15.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro14
@@ -98,7 +98,7 @@ namespace Bravara
             this.textboxX_fensaro14.Name = "textboxX_fensaro14";
             this.textboxX_fensaro14.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro14.TabIndex = 267;
-            this.textboxX_fensaro14.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro14.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX17
@@ -167,7 +167,7 @@ namespace Bravara
             this.textboxX_fensaro13.Name = "textboxX_fensaro13";
             this.textboxX_fensaro13.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro13.TabIndex = 262;
-            this.textboxX_fensaro13.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro13.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // comboBoxEx2
@@ -268,7 +268,7 @@ namespace Bravara
             this.textboxX_fensaro12.Name = "textboxX_fensaro12";
             this.textboxX_fensaro12.Size = new System.Drawing.Size(783, 20);
             this.textboxX_fensaro12.TabIndex = 257;
-            this.textboxX_fensaro12.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro12.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX12
@@ -290,7 +290,7 @@ namespace Bravara
             this.textboxX_fensaro11.Name = "textboxX_fensaro11";
             this.textboxX_fensaro11.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro11.TabIndex = 255;
-            this.textboxX_fensaro11.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro11.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX11
@@ -312,7 +312,7 @@ namespace Bravara
             this.textboxX_fensaro10.Name = "textboxX_fensaro10";
             this.textboxX_fensaro10.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro10.TabIndex = 253;
-            this.textboxX_fensaro10.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro10.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX10
@@ -334,7 +334,7 @@ namespace Bravara
             this.textboxX_fensaro9.Name = "textboxX_fensaro9";
             this.textboxX_fensaro9.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro9.TabIndex = 251;
-            this.textboxX_fensaro9.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro9.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro9.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX9
@@ -356,7 +356,7 @@ namespace Bravara
             this.textboxX_fensaro8.Name = "textboxX_fensaro8";
             this.textboxX_fensaro8.Size = new System.Drawing.Size(72, 20);
             this.textboxX_fensaro8.TabIndex = 249;
-            this.textboxX_fensaro8.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro8.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro8.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX8
@@ -378,7 +378,7 @@ namespace Bravara
             this.textboxX_fensaro7.Name = "textboxX_fensaro7";
             this.textboxX_fensaro7.Size = new System.Drawing.Size(72, 20);
             this.textboxX_fensaro7.TabIndex = 247;
-            this.textboxX_fensaro7.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro7.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro7.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX7
@@ -400,7 +400,7 @@ namespace Bravara
             this.textboxX_fensaro6.Name = "textboxX_fensaro6";
             this.textboxX_fensaro6.Size = new System.Drawing.Size(392, 20);
             this.textboxX_fensaro6.TabIndex = 245;
-            this.textboxX_fensaro6.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro6.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro6.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem3
@@ -449,7 +449,7 @@ namespace Bravara
             this.textboxX_fensaro32.Name = "textboxX_fensaro32";
             this.textboxX_fensaro32.Size = new System.Drawing.Size(392, 20);
             this.textboxX_fensaro32.TabIndex = 272;
-            this.textboxX_fensaro32.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro32.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro32.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX38
@@ -481,7 +481,7 @@ namespace Bravara
             this.textboxX_fensaro31.Name = "textboxX_fensaro31";
             this.textboxX_fensaro31.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro31.TabIndex = 269;
-            this.textboxX_fensaro31.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro31.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro31.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX36
@@ -503,7 +503,7 @@ namespace Bravara
             this.textboxX_fensaro30.Name = "textboxX_fensaro30";
             this.textboxX_fensaro30.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro30.TabIndex = 267;
-            this.textboxX_fensaro30.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro30.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro30.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX35
@@ -525,7 +525,7 @@ namespace Bravara
             this.textboxX_fensaro29.Name = "textboxX_fensaro29";
             this.textboxX_fensaro29.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro29.TabIndex = 265;
-            this.textboxX_fensaro29.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro29.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro29.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX34
@@ -547,7 +547,7 @@ namespace Bravara
             this.textboxX_fensaro28.Name = "textboxX_fensaro28";
             this.textboxX_fensaro28.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro28.TabIndex = 263;
-            this.textboxX_fensaro28.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro28.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro28.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX33
@@ -853,7 +853,7 @@ namespace Bravara
             this.textboxX_fensaro272.Name = "textboxX_fensaro272";
             this.textboxX_fensaro272.Size = new System.Drawing.Size(89, 20);
             this.textboxX_fensaro272.TabIndex = 642;
-            this.textboxX_fensaro272.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro272.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro272.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX285
@@ -875,7 +875,7 @@ namespace Bravara
             this.textboxX_fensaro273.Name = "textboxX_fensaro273";
             this.textboxX_fensaro273.Size = new System.Drawing.Size(286, 20);
             this.textboxX_fensaro273.TabIndex = 640;
-            this.textboxX_fensaro273.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro273.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro273.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX287
@@ -897,7 +897,7 @@ namespace Bravara
             this.textboxX_fensaro274.Name = "textboxX_fensaro274";
             this.textboxX_fensaro274.Size = new System.Drawing.Size(105, 20);
             this.textboxX_fensaro274.TabIndex = 637;
-            this.textboxX_fensaro274.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro274.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro274.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_fensaro275
@@ -909,7 +909,7 @@ namespace Bravara
             this.textboxX_fensaro275.Name = "textboxX_fensaro275";
             this.textboxX_fensaro275.Size = new System.Drawing.Size(42, 20);
             this.textboxX_fensaro275.TabIndex = 636;
-            this.textboxX_fensaro275.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro275.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro275.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX289
@@ -931,7 +931,7 @@ namespace Bravara
             this.textboxX_fensaro276.Name = "textboxX_fensaro276";
             this.textboxX_fensaro276.Size = new System.Drawing.Size(264, 20);
             this.textboxX_fensaro276.TabIndex = 634;
-            this.textboxX_fensaro276.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.textboxX_fensaro276.TypeAll = fensaro.TypeAll.Text;
             this.textboxX_fensaro276.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX290

@@ -1,7 +1,7 @@
 using System.Windows.Forms;
 using System.Drawing;
 using DevComponents.DotNetBar;
-using ChekadTextbox;
+using fensaro;
 
 namespace Bravara
 {
@@ -240,137 +240,137 @@ namespace Bravara
             this.groupPanel1 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.labelX28 = new DevComponents.DotNetBar.LabelX();
             this.labelX27 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad9 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad9 = new fensaro.TextboxX_chekadAll();
             this.groupBox2 = new System.Windows.Forms.GroupBox();
-            this.textboxX_chekad38 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad38 = new fensaro.TextboxX_chekadAll();
             this.labelX29 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad39 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad40 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad41 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad39 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad40 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad41 = new fensaro.TextboxX_chekadAll();
             this.labelX30 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad42 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad42 = new fensaro.TextboxX_chekadAll();
             this.labelX31 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad43 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad44 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad45 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad43 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad44 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad45 = new fensaro.TextboxX_chekadAll();
             this.labelX32 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad46 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad46 = new fensaro.TextboxX_chekadAll();
             this.labelX33 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad47 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad48 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad49 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad47 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad48 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad49 = new fensaro.TextboxX_chekadAll();
             this.labelX34 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad50 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad50 = new fensaro.TextboxX_chekadAll();
             this.labelX35 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad51 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad52 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad53 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad51 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad52 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad53 = new fensaro.TextboxX_chekadAll();
             this.labelX36 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad54 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad54 = new fensaro.TextboxX_chekadAll();
             this.labelX37 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad55 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad56 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad57 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad55 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad56 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad57 = new fensaro.TextboxX_chekadAll();
             this.labelX38 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad58 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad58 = new fensaro.TextboxX_chekadAll();
             this.labelX39 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad59 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad60 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad61 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad59 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad60 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad61 = new fensaro.TextboxX_chekadAll();
             this.labelX40 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad62 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad62 = new fensaro.TextboxX_chekadAll();
             this.labelX41 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad63 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad64 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad65 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad63 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad64 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad65 = new fensaro.TextboxX_chekadAll();
             this.labelX42 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad66 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad67 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad66 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad67 = new fensaro.TextboxX_chekadAll();
             this.labelX43 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad68 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad68 = new fensaro.TextboxX_chekadAll();
             this.labelX44 = new DevComponents.DotNetBar.LabelX();
             this.labelX45 = new DevComponents.DotNetBar.LabelX();
             this.labelX46 = new DevComponents.DotNetBar.LabelX();
             this.labelX47 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad69 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad69 = new fensaro.TextboxX_chekadAll();
             this.labelX48 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad70 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad71 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad70 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad71 = new fensaro.TextboxX_chekadAll();
             this.labelX49 = new DevComponents.DotNetBar.LabelX();
             this.labelX50 = new DevComponents.DotNetBar.LabelX();
             this.labelX51 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad72 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad73 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad72 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad73 = new fensaro.TextboxX_chekadAll();
             this.labelX52 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad74 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad74 = new fensaro.TextboxX_chekadAll();
             this.TabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
             this.TabControlPanel1 = new DevComponents.DotNetBar.TabControlPanel();
             this.GroupPanel2 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.labelX26 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad2 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad2 = new fensaro.TextboxX_chekadAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
             this.groupBox1 = new System.Windows.Forms.GroupBox();
-            this.textboxX_chekad34 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad34 = new fensaro.TextboxX_chekadAll();
             this.labelX24 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad35 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad36 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad37 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad35 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad36 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad37 = new fensaro.TextboxX_chekadAll();
             this.labelX25 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad30 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad30 = new fensaro.TextboxX_chekadAll();
             this.labelX22 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad31 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad32 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad33 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad31 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad32 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad33 = new fensaro.TextboxX_chekadAll();
             this.labelX23 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad26 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad26 = new fensaro.TextboxX_chekadAll();
             this.labelX20 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad27 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad28 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad29 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad27 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad28 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad29 = new fensaro.TextboxX_chekadAll();
             this.labelX21 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad22 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad22 = new fensaro.TextboxX_chekadAll();
             this.labelX18 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad23 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad24 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad25 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad23 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad24 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad25 = new fensaro.TextboxX_chekadAll();
             this.labelX19 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad18 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad18 = new fensaro.TextboxX_chekadAll();
             this.labelX16 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad19 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad20 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad21 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad19 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad20 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad21 = new fensaro.TextboxX_chekadAll();
             this.labelX17 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad14 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad14 = new fensaro.TextboxX_chekadAll();
             this.labelX14 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad15 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad16 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad17 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad15 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad16 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad17 = new fensaro.TextboxX_chekadAll();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad10 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad10 = new fensaro.TextboxX_chekadAll();
             this.labelX12 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad11 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad12 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad13 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad11 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad12 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad13 = new fensaro.TextboxX_chekadAll();
             this.labelX13 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad4 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad8 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad4 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad8 = new fensaro.TextboxX_chekadAll();
             this.labelX11 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad3 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad3 = new fensaro.TextboxX_chekadAll();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
             this.labelX10 = new DevComponents.DotNetBar.LabelX();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad6 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad6 = new fensaro.TextboxX_chekadAll();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad7 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad5 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad7 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad5 = new fensaro.TextboxX_chekadAll();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.textboxX_chekad1 = new ChekadTextbox.TextboxX_chekadAll();
-            this.TextBoxX2 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad1 = new fensaro.TextboxX_chekadAll();
+            this.TextBoxX2 = new fensaro.TextboxX_chekadAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TextBoxX1 = new ChekadTextbox.TextboxX_chekadAll();
+            this.TextBoxX1 = new fensaro.TextboxX_chekadAll();
             this.TabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -519,7 +519,7 @@ namespace Bravara
             this.textboxX_chekad9.Name = "textboxX_chekad9";
             this.textboxX_chekad9.Size = new System.Drawing.Size(727, 20);
             this.textboxX_chekad9.TabIndex = 185;
-            this.textboxX_chekad9.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad9.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad9.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // groupBox2
@@ -595,7 +595,7 @@ namespace Bravara
             this.textboxX_chekad38.Name = "textboxX_chekad38";
             this.textboxX_chekad38.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad38.TabIndex = 225;
-            this.textboxX_chekad38.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad38.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad38.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX29
@@ -617,7 +617,7 @@ namespace Bravara
             this.textboxX_chekad39.Name = "textboxX_chekad39";
             this.textboxX_chekad39.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad39.TabIndex = 229;
-            this.textboxX_chekad39.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad39.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad39.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad40
@@ -629,7 +629,7 @@ namespace Bravara
             this.textboxX_chekad40.Name = "textboxX_chekad40";
             this.textboxX_chekad40.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad40.TabIndex = 228;
-            this.textboxX_chekad40.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad40.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad40.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad41
@@ -641,7 +641,7 @@ namespace Bravara
             this.textboxX_chekad41.Name = "textboxX_chekad41";
             this.textboxX_chekad41.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad41.TabIndex = 226;
-            this.textboxX_chekad41.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad41.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad41.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX30
@@ -663,7 +663,7 @@ namespace Bravara
             this.textboxX_chekad42.Name = "textboxX_chekad42";
             this.textboxX_chekad42.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad42.TabIndex = 219;
-            this.textboxX_chekad42.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad42.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad42.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX31
@@ -685,7 +685,7 @@ namespace Bravara
             this.textboxX_chekad43.Name = "textboxX_chekad43";
             this.textboxX_chekad43.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad43.TabIndex = 223;
-            this.textboxX_chekad43.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad43.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad43.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad44
@@ -697,7 +697,7 @@ namespace Bravara
             this.textboxX_chekad44.Name = "textboxX_chekad44";
             this.textboxX_chekad44.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad44.TabIndex = 222;
-            this.textboxX_chekad44.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad44.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad44.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad45
@@ -709,7 +709,7 @@ namespace Bravara
             this.textboxX_chekad45.Name = "textboxX_chekad45";
             this.textboxX_chekad45.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad45.TabIndex = 220;
-            this.textboxX_chekad45.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad45.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad45.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX32
@@ -731,7 +731,7 @@ namespace Bravara
             this.textboxX_chekad46.Name = "textboxX_chekad46";
             this.textboxX_chekad46.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad46.TabIndex = 213;
-            this.textboxX_chekad46.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad46.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad46.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX33
@@ -753,7 +753,7 @@ namespace Bravara
             this.textboxX_chekad47.Name = "textboxX_chekad47";
             this.textboxX_chekad47.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad47.TabIndex = 217;
-            this.textboxX_chekad47.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad47.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad47.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad48
@@ -765,7 +765,7 @@ namespace Bravara
             this.textboxX_chekad48.Name = "textboxX_chekad48";
             this.textboxX_chekad48.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad48.TabIndex = 216;
-            this.textboxX_chekad48.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad48.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad48.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad49
@@ -777,7 +777,7 @@ namespace Bravara
             this.textboxX_chekad49.Name = "textboxX_chekad49";
             this.textboxX_chekad49.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad49.TabIndex = 214;
-            this.textboxX_chekad49.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad49.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad49.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX34
@@ -799,7 +799,7 @@ namespace Bravara
             this.textboxX_chekad50.Name = "textboxX_chekad50";
             this.textboxX_chekad50.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad50.TabIndex = 207;
-            this.textboxX_chekad50.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad50.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad50.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX35
@@ -821,7 +821,7 @@ namespace Bravara
             this.textboxX_chekad51.Name = "textboxX_chekad51";
             this.textboxX_chekad51.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad51.TabIndex = 211;
-            this.textboxX_chekad51.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad51.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad51.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad52
@@ -833,7 +833,7 @@ namespace Bravara
             this.textboxX_chekad52.Name = "textboxX_chekad52";
             this.textboxX_chekad52.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad52.TabIndex = 210;
-            this.textboxX_chekad52.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad52.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad52.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad53
@@ -845,7 +845,7 @@ namespace Bravara
             this.textboxX_chekad53.Name = "textboxX_chekad53";
             this.textboxX_chekad53.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad53.TabIndex = 208;
-            this.textboxX_chekad53.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad53.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad53.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX36
@@ -867,7 +867,7 @@ namespace Bravara
             this.textboxX_chekad54.Name = "textboxX_chekad54";
             this.textboxX_chekad54.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad54.TabIndex = 201;
-            this.textboxX_chekad54.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad54.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad54.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX37
@@ -889,7 +889,7 @@ namespace Bravara
             this.textboxX_chekad55.Name = "textboxX_chekad55";
             this.textboxX_chekad55.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad55.TabIndex = 205;
-            this.textboxX_chekad55.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad55.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad55.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad56
@@ -901,7 +901,7 @@ namespace Bravara
             this.textboxX_chekad56.Name = "textboxX_chekad56";
             this.textboxX_chekad56.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad56.TabIndex = 204;
-            this.textboxX_chekad56.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad56.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad56.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad57
@@ -913,7 +913,7 @@ namespace Bravara
             this.textboxX_chekad57.Name = "textboxX_chekad57";
             this.textboxX_chekad57.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad57.TabIndex = 202;
-            this.textboxX_chekad57.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad57.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad57.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX38
@@ -935,7 +935,7 @@ namespace Bravara
             this.textboxX_chekad58.Name = "textboxX_chekad58";
             this.textboxX_chekad58.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad58.TabIndex = 195;
-            this.textboxX_chekad58.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad58.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad58.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX39
@@ -957,7 +957,7 @@ namespace Bravara
             this.textboxX_chekad59.Name = "textboxX_chekad59";
             this.textboxX_chekad59.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad59.TabIndex = 199;
-            this.textboxX_chekad59.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad59.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad59.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad60
@@ -969,7 +969,7 @@ namespace Bravara
             this.textboxX_chekad60.Name = "textboxX_chekad60";
             this.textboxX_chekad60.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad60.TabIndex = 198;
-            this.textboxX_chekad60.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad60.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad60.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad61
@@ -981,7 +981,7 @@ namespace Bravara
             this.textboxX_chekad61.Name = "textboxX_chekad61";
             this.textboxX_chekad61.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad61.TabIndex = 196;
-            this.textboxX_chekad61.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad61.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad61.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX40
@@ -1003,7 +1003,7 @@ namespace Bravara
             this.textboxX_chekad62.Name = "textboxX_chekad62";
             this.textboxX_chekad62.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad62.TabIndex = 189;
-            this.textboxX_chekad62.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad62.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad62.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX41
@@ -1025,7 +1025,7 @@ namespace Bravara
             this.textboxX_chekad63.Name = "textboxX_chekad63";
             this.textboxX_chekad63.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad63.TabIndex = 193;
-            this.textboxX_chekad63.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad63.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad63.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad64
@@ -1037,7 +1037,7 @@ namespace Bravara
             this.textboxX_chekad64.Name = "textboxX_chekad64";
             this.textboxX_chekad64.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad64.TabIndex = 192;
-            this.textboxX_chekad64.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad64.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad64.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad65
@@ -1049,7 +1049,7 @@ namespace Bravara
             this.textboxX_chekad65.Name = "textboxX_chekad65";
             this.textboxX_chekad65.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad65.TabIndex = 190;
-            this.textboxX_chekad65.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad65.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad65.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX42
@@ -1071,7 +1071,7 @@ namespace Bravara
             this.textboxX_chekad66.Name = "textboxX_chekad66";
             this.textboxX_chekad66.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad66.TabIndex = 187;
-            this.textboxX_chekad66.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad66.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad66.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad67
@@ -1083,7 +1083,7 @@ namespace Bravara
             this.textboxX_chekad67.Name = "textboxX_chekad67";
             this.textboxX_chekad67.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad67.TabIndex = 186;
-            this.textboxX_chekad67.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad67.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad67.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX43
@@ -1105,7 +1105,7 @@ namespace Bravara
             this.textboxX_chekad68.Name = "textboxX_chekad68";
             this.textboxX_chekad68.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad68.TabIndex = 17;
-            this.textboxX_chekad68.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad68.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad68.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX44
@@ -1157,7 +1157,7 @@ namespace Bravara
             this.textboxX_chekad69.Name = "textboxX_chekad69";
             this.textboxX_chekad69.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad69.TabIndex = 179;
-            this.textboxX_chekad69.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad69.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad69.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX48
@@ -1179,7 +1179,7 @@ namespace Bravara
             this.textboxX_chekad70.Name = "textboxX_chekad70";
             this.textboxX_chekad70.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad70.TabIndex = 178;
-            this.textboxX_chekad70.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad70.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad70.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad71
@@ -1191,7 +1191,7 @@ namespace Bravara
             this.textboxX_chekad71.Name = "textboxX_chekad71";
             this.textboxX_chekad71.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad71.TabIndex = 42;
-            this.textboxX_chekad71.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad71.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad71.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX49
@@ -1233,7 +1233,7 @@ namespace Bravara
             this.textboxX_chekad72.Name = "textboxX_chekad72";
             this.textboxX_chekad72.Size = new System.Drawing.Size(220, 20);
             this.textboxX_chekad72.TabIndex = 13;
-            this.textboxX_chekad72.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad72.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad72.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad73
@@ -1245,7 +1245,7 @@ namespace Bravara
             this.textboxX_chekad73.Name = "textboxX_chekad73";
             this.textboxX_chekad73.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad73.TabIndex = 11;
-            this.textboxX_chekad73.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad73.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad73.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX52
@@ -1267,7 +1267,7 @@ namespace Bravara
             this.textboxX_chekad74.Name = "textboxX_chekad74";
             this.textboxX_chekad74.Size = new System.Drawing.Size(220, 20);
             this.textboxX_chekad74.TabIndex = 9;
-            this.textboxX_chekad74.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad74.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad74.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TabItem2
@@ -1351,7 +1351,7 @@ namespace Bravara
             this.textboxX_chekad2.Name = "textboxX_chekad2";
             this.textboxX_chekad2.Size = new System.Drawing.Size(727, 20);
             this.textboxX_chekad2.TabIndex = 185;
-            this.textboxX_chekad2.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad2.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX5
@@ -1437,7 +1437,7 @@ namespace Bravara
             this.textboxX_chekad34.Name = "textboxX_chekad34";
             this.textboxX_chekad34.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad34.TabIndex = 225;
-            this.textboxX_chekad34.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad34.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad34.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX24
@@ -1459,7 +1459,7 @@ namespace Bravara
             this.textboxX_chekad35.Name = "textboxX_chekad35";
             this.textboxX_chekad35.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad35.TabIndex = 229;
-            this.textboxX_chekad35.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad35.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad35.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad36
@@ -1471,7 +1471,7 @@ namespace Bravara
             this.textboxX_chekad36.Name = "textboxX_chekad36";
             this.textboxX_chekad36.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad36.TabIndex = 228;
-            this.textboxX_chekad36.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad36.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad36.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad37
@@ -1483,7 +1483,7 @@ namespace Bravara
             this.textboxX_chekad37.Name = "textboxX_chekad37";
             this.textboxX_chekad37.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad37.TabIndex = 226;
-            this.textboxX_chekad37.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad37.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad37.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX25
@@ -1505,7 +1505,7 @@ namespace Bravara
             this.textboxX_chekad30.Name = "textboxX_chekad30";
             this.textboxX_chekad30.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad30.TabIndex = 219;
-            this.textboxX_chekad30.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad30.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad30.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX22
@@ -1527,7 +1527,7 @@ namespace Bravara
             this.textboxX_chekad31.Name = "textboxX_chekad31";
             this.textboxX_chekad31.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad31.TabIndex = 223;
-            this.textboxX_chekad31.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad31.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad31.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad32
@@ -1539,7 +1539,7 @@ namespace Bravara
             this.textboxX_chekad32.Name = "textboxX_chekad32";
             this.textboxX_chekad32.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad32.TabIndex = 222;
-            this.textboxX_chekad32.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad32.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad32.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad33
@@ -1551,7 +1551,7 @@ namespace Bravara
             this.textboxX_chekad33.Name = "textboxX_chekad33";
             this.textboxX_chekad33.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad33.TabIndex = 220;
-            this.textboxX_chekad33.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad33.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad33.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX23
@@ -1573,7 +1573,7 @@ namespace Bravara
             this.textboxX_chekad26.Name = "textboxX_chekad26";
             this.textboxX_chekad26.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad26.TabIndex = 213;
-            this.textboxX_chekad26.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad26.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad26.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX20
@@ -1595,7 +1595,7 @@ namespace Bravara
             this.textboxX_chekad27.Name = "textboxX_chekad27";
             this.textboxX_chekad27.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad27.TabIndex = 217;
-            this.textboxX_chekad27.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad27.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad27.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad28
@@ -1607,7 +1607,7 @@ namespace Bravara
             this.textboxX_chekad28.Name = "textboxX_chekad28";
             this.textboxX_chekad28.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad28.TabIndex = 216;
-            this.textboxX_chekad28.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad28.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad28.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad29
@@ -1619,7 +1619,7 @@ namespace Bravara
             this.textboxX_chekad29.Name = "textboxX_chekad29";
             this.textboxX_chekad29.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad29.TabIndex = 214;
-            this.textboxX_chekad29.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad29.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad29.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX21
@@ -1641,7 +1641,7 @@ namespace Bravara
             this.textboxX_chekad22.Name = "textboxX_chekad22";
             this.textboxX_chekad22.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad22.TabIndex = 207;
-            this.textboxX_chekad22.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad22.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad22.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX18
@@ -1663,7 +1663,7 @@ namespace Bravara
             this.textboxX_chekad23.Name = "textboxX_chekad23";
             this.textboxX_chekad23.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad23.TabIndex = 211;
-            this.textboxX_chekad23.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad23.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad23.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad24
@@ -1675,7 +1675,7 @@ namespace Bravara
             this.textboxX_chekad24.Name = "textboxX_chekad24";
             this.textboxX_chekad24.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad24.TabIndex = 210;
-            this.textboxX_chekad24.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad24.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad24.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad25
@@ -1687,7 +1687,7 @@ namespace Bravara
             this.textboxX_chekad25.Name = "textboxX_chekad25";
             this.textboxX_chekad25.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad25.TabIndex = 208;
-            this.textboxX_chekad25.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad25.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad25.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX19
@@ -1709,7 +1709,7 @@ namespace Bravara
             this.textboxX_chekad18.Name = "textboxX_chekad18";
             this.textboxX_chekad18.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad18.TabIndex = 201;
-            this.textboxX_chekad18.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad18.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX16
@@ -1731,7 +1731,7 @@ namespace Bravara
             this.textboxX_chekad19.Name = "textboxX_chekad19";
             this.textboxX_chekad19.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad19.TabIndex = 205;
-            this.textboxX_chekad19.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad19.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad20
@@ -1743,7 +1743,7 @@ namespace Bravara
             this.textboxX_chekad20.Name = "textboxX_chekad20";
             this.textboxX_chekad20.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad20.TabIndex = 204;
-            this.textboxX_chekad20.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad20.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad21
@@ -1755,7 +1755,7 @@ namespace Bravara
             this.textboxX_chekad21.Name = "textboxX_chekad21";
             this.textboxX_chekad21.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad21.TabIndex = 202;
-            this.textboxX_chekad21.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad21.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad21.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX17
@@ -1777,7 +1777,7 @@ namespace Bravara
             this.textboxX_chekad14.Name = "textboxX_chekad14";
             this.textboxX_chekad14.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad14.TabIndex = 195;
-            this.textboxX_chekad14.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad14.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX14
@@ -1799,7 +1799,7 @@ namespace Bravara
             this.textboxX_chekad15.Name = "textboxX_chekad15";
             this.textboxX_chekad15.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad15.TabIndex = 199;
-            this.textboxX_chekad15.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad15.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad16
@@ -1811,7 +1811,7 @@ namespace Bravara
             this.textboxX_chekad16.Name = "textboxX_chekad16";
             this.textboxX_chekad16.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad16.TabIndex = 198;
-            this.textboxX_chekad16.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad16.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad17
@@ -1823,7 +1823,7 @@ namespace Bravara
             this.textboxX_chekad17.Name = "textboxX_chekad17";
             this.textboxX_chekad17.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad17.TabIndex = 196;
-            this.textboxX_chekad17.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad17.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad17.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX15
@@ -1845,7 +1845,7 @@ namespace Bravara
             this.textboxX_chekad10.Name = "textboxX_chekad10";
             this.textboxX_chekad10.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad10.TabIndex = 189;
-            this.textboxX_chekad10.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad10.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX12
@@ -1867,7 +1867,7 @@ namespace Bravara
             this.textboxX_chekad11.Name = "textboxX_chekad11";
             this.textboxX_chekad11.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad11.TabIndex = 193;
-            this.textboxX_chekad11.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad11.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad12
@@ -1879,7 +1879,7 @@ namespace Bravara
             this.textboxX_chekad12.Name = "textboxX_chekad12";
             this.textboxX_chekad12.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad12.TabIndex = 192;
-            this.textboxX_chekad12.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad12.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad13
@@ -1891,7 +1891,7 @@ namespace Bravara
             this.textboxX_chekad13.Name = "textboxX_chekad13";
             this.textboxX_chekad13.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad13.TabIndex = 190;
-            this.textboxX_chekad13.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad13.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX13
@@ -1913,7 +1913,7 @@ namespace Bravara
             this.textboxX_chekad4.Name = "textboxX_chekad4";
             this.textboxX_chekad4.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad4.TabIndex = 187;
-            this.textboxX_chekad4.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad4.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad8
@@ -1925,7 +1925,7 @@ namespace Bravara
             this.textboxX_chekad8.Name = "textboxX_chekad8";
             this.textboxX_chekad8.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad8.TabIndex = 186;
-            this.textboxX_chekad8.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad8.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad8.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX11
@@ -1947,7 +1947,7 @@ namespace Bravara
             this.textboxX_chekad3.Name = "textboxX_chekad3";
             this.textboxX_chekad3.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad3.TabIndex = 17;
-            this.textboxX_chekad3.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad3.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX9
@@ -1999,7 +1999,7 @@ namespace Bravara
             this.textboxX_chekad6.Name = "textboxX_chekad6";
             this.textboxX_chekad6.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad6.TabIndex = 179;
-            this.textboxX_chekad6.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad6.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad6.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX7
@@ -2021,7 +2021,7 @@ namespace Bravara
             this.textboxX_chekad7.Name = "textboxX_chekad7";
             this.textboxX_chekad7.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad7.TabIndex = 178;
-            this.textboxX_chekad7.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad7.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad7.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_chekad5
@@ -2033,7 +2033,7 @@ namespace Bravara
             this.textboxX_chekad5.Name = "textboxX_chekad5";
             this.textboxX_chekad5.Size = new System.Drawing.Size(107, 20);
             this.textboxX_chekad5.TabIndex = 42;
-            this.textboxX_chekad5.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad5.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX8
@@ -2075,7 +2075,7 @@ namespace Bravara
             this.textboxX_chekad1.Name = "textboxX_chekad1";
             this.textboxX_chekad1.Size = new System.Drawing.Size(220, 20);
             this.textboxX_chekad1.TabIndex = 13;
-            this.textboxX_chekad1.TypeAll = ChekadTextbox.TypeAll.None;
+            this.textboxX_chekad1.TypeAll = fensaro.TypeAll.None;
             this.textboxX_chekad1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TextBoxX2
@@ -2087,7 +2087,7 @@ namespace Bravara
             this.TextBoxX2.Name = "TextBoxX2";
             this.TextBoxX2.Size = new System.Drawing.Size(107, 20);
             this.TextBoxX2.TabIndex = 11;
-            this.TextBoxX2.TypeAll = ChekadTextbox.TypeAll.None;
+            this.TextBoxX2.TypeAll = fensaro.TypeAll.None;
             this.TextBoxX2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // LabelX1
@@ -2109,7 +2109,7 @@ namespace Bravara
             this.TextBoxX1.Name = "TextBoxX1";
             this.TextBoxX1.Size = new System.Drawing.Size(220, 20);
             this.TextBoxX1.TabIndex = 9;
-            this.TextBoxX1.TypeAll = ChekadTextbox.TypeAll.None;
+            this.TextBoxX1.TypeAll = fensaro.TypeAll.None;
             this.TextBoxX1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TabItem1

@@ -20,29 +20,29 @@ namespace Bravara
             Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-            this.TDeh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDeh = new fensaro.TextboxX_fensaroAll();
             this.LDeh = new DevComponents.DotNetBar.LabelX();
             this.GroupPanel2 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.buttonX1 = new DevComponents.DotNetBar.ButtonX();
-            this.modat = new FensaroTextbox.TextboxX_fensaroAll();
+            this.modat = new fensaro.TextboxX_fensaroAll();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
-            this.DateP = new FensaroTextbox.TextboxX_fensaroAll();
+            this.DateP = new fensaro.TextboxX_fensaroAll();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.DateS = new FensaroTextbox.TextboxX_fensaroAll();
+            this.DateS = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
-            this.MabH = new FensaroTextbox.TextboxX_fensaroAll();
+            this.MabH = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.MabB = new FensaroTextbox.TextboxX_fensaroAll();
+            this.MabB = new fensaro.TextboxX_fensaroAll();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
-            this.Mojri = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Mojri = new fensaro.TextboxX_fensaroAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.Name = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Name = new fensaro.TextboxX_fensaroAll();
             this.buttonX2 = new DevComponents.DotNetBar.ButtonX();
-            this.Sharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Sharh = new fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.Id = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Id = new fensaro.TextboxX_fensaroAll();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -110,12 +110,12 @@ namespace Bravara
             this.TDeh.Location = new System.Drawing.Point(549, 3);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 260;
-            this.TDeh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDeh.TypeAll = fensaro.TypeAll.Text;
             this.TDeh.WatermarkText = "انتخاب با F1";
             this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
             this.TDeh.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyUp);
@@ -202,10 +202,10 @@ namespace Bravara
             this.modat.Location = new System.Drawing.Point(20, 32);
             this.modat.MaxLength = 3;
             this.modat.Name = "modat";
-            this.modat.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.modat.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.modat.Size = new System.Drawing.Size(105, 20);
             this.modat.TabIndex = 0;
-            this.modat.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.modat.TypeAll = fensaro.TypeAll.Text;
             this.modat.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX9
@@ -228,10 +228,10 @@ namespace Bravara
             this.DateP.Location = new System.Drawing.Point(211, 32);
             this.DateP.MaxLength = 10;
             this.DateP.Name = "DateP";
-            this.DateP.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.DateP.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.DateP.Size = new System.Drawing.Size(105, 20);
             this.DateP.TabIndex = 7;
-            this.DateP.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.DateP.TypeAll = fensaro.TypeAll.Date;
             this.DateP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.DateP.KeyUp += new System.Windows.Forms.KeyEventHandler(this.DateS_KeyUp);
             // 
@@ -266,10 +266,10 @@ namespace Bravara
             this.DateS.Location = new System.Drawing.Point(403, 32);
             this.DateS.MaxLength = 10;
             this.DateS.Name = "DateS";
-            this.DateS.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.DateS.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.DateS.Size = new System.Drawing.Size(105, 20);
             this.DateS.TabIndex = 6;
-            this.DateS.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.DateS.TypeAll = fensaro.TypeAll.Date;
             this.DateS.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.DateS.KeyUp += new System.Windows.Forms.KeyEventHandler(this.DateS_KeyUp);
             // 
@@ -293,10 +293,10 @@ namespace Bravara
             this.MabH.Location = new System.Drawing.Point(582, 32);
             this.MabH.MaxLength = 15;
             this.MabH.Name = "MabH";
-            this.MabH.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.MabH.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.MabH.Size = new System.Drawing.Size(137, 20);
             this.MabH.TabIndex = 5;
-            this.MabH.TypeAll = FensaroTextbox.TypeAll.Currency;
+            this.MabH.TypeAll = fensaro.TypeAll.Currency;
             this.MabH.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.MabH.WatermarkText = "به ریال";
             // 
@@ -320,10 +320,10 @@ namespace Bravara
             this.MabB.Location = new System.Drawing.Point(795, 32);
             this.MabB.MaxLength = 15;
             this.MabB.Name = "MabB";
-            this.MabB.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.MabB.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.MabB.Size = new System.Drawing.Size(137, 20);
             this.MabB.TabIndex = 4;
-            this.MabB.TypeAll = FensaroTextbox.TypeAll.Currency;
+            this.MabB.TypeAll = fensaro.TypeAll.Currency;
             this.MabB.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.MabB.WatermarkText = "به ریال";
             // 
@@ -347,10 +347,10 @@ namespace Bravara
             this.Mojri.Location = new System.Drawing.Point(20, 6);
             this.Mojri.MaxLength = 200;
             this.Mojri.Name = "Mojri";
-            this.Mojri.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Mojri.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Mojri.Size = new System.Drawing.Size(296, 20);
             this.Mojri.TabIndex = 3;
-            this.Mojri.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Mojri.TypeAll = fensaro.TypeAll.Text;
             this.Mojri.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX2
@@ -373,10 +373,10 @@ namespace Bravara
             this.Name.Location = new System.Drawing.Point(403, 6);
             this.Name.MaxLength = 200;
             this.Name.Name = "Name";
-            this.Name.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Name.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Name.Size = new System.Drawing.Size(316, 20);
             this.Name.TabIndex = 2;
-            this.Name.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Name.TypeAll = fensaro.TypeAll.Text;
             this.Name.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // buttonX2
@@ -402,10 +402,10 @@ namespace Bravara
             this.Sharh.Location = new System.Drawing.Point(403, 58);
             this.Sharh.MaxLength = 200;
             this.Sharh.Name = "Sharh";
-            this.Sharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Sharh.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Sharh.Size = new System.Drawing.Size(529, 20);
             this.Sharh.TabIndex = 8;
-            this.Sharh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Sharh.TypeAll = fensaro.TypeAll.Text;
             this.Sharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Sharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Sharh_KeyDown);
             // 
@@ -440,10 +440,10 @@ namespace Bravara
             this.Id.Location = new System.Drawing.Point(795, 6);
             this.Id.MaxLength = 6;
             this.Id.Name = "Id";
-            this.Id.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Id.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Id.Size = new System.Drawing.Size(137, 20);
             this.Id.TabIndex = 1;
-            this.Id.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Id.TypeAll = fensaro.TypeAll.Text;
             this.Id.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Id.TextChanged += new System.EventHandler(this.Id_TextChanged);
             // 
@@ -632,10 +632,10 @@ namespace Bravara
 
         internal DevComponents.DotNetBar.PanelEx PanelEx1;
         internal DevComponents.DotNetBar.Controls.GroupPanel GroupPanel2;
-        internal FensaroTextbox.TextboxX_fensaroAll Sharh;
+        internal fensaro.TextboxX_fensaroAll Sharh;
         internal DevComponents.DotNetBar.LabelX labelX4;
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll Id;
+        internal fensaro.TextboxX_fensaroAll Id;
         internal Janus.Windows.GridEX.GridEX Dg;
         internal System.Windows.Forms.BindingNavigator BindingNavigator1;
         internal System.Windows.Forms.ToolStripSeparator BindingNavigatorSeparator;
@@ -649,24 +649,24 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
         internal DevComponents.DotNetBar.ButtonX buttonX2;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal new FensaroTextbox.TextboxX_fensaroAll Name;
+        internal new fensaro.TextboxX_fensaroAll Name;
         internal DevComponents.DotNetBar.LabelX labelX8;
         internal DevComponents.DotNetBar.LabelX labelX7;
-        internal FensaroTextbox.TextboxX_fensaroAll DateS;
+        internal fensaro.TextboxX_fensaroAll DateS;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal FensaroTextbox.TextboxX_fensaroAll MabH;
+        internal fensaro.TextboxX_fensaroAll MabH;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll MabB;
+        internal fensaro.TextboxX_fensaroAll MabB;
         internal DevComponents.DotNetBar.LabelX labelX3;
-        internal FensaroTextbox.TextboxX_fensaroAll Mojri;
+        internal fensaro.TextboxX_fensaroAll Mojri;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal FensaroTextbox.TextboxX_fensaroAll DateP;
-        internal FensaroTextbox.TextboxX_fensaroAll modat;
+        internal fensaro.TextboxX_fensaroAll DateP;
+        internal fensaro.TextboxX_fensaroAll modat;
         internal DevComponents.DotNetBar.ButtonX buttonX1;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         private System.Windows.Forms.ToolStripButton toolStripButton2;
         internal DevComponents.DotNetBar.ButtonX ButtonX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TDeh;
+        internal fensaro.TextboxX_fensaroAll TDeh;
         internal DevComponents.DotNetBar.LabelX LDeh;
     }
 }

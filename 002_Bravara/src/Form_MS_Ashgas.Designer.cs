@@ -25,15 +25,15 @@ namespace Bravara
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
-            this.Telphon = new FensaroTextbox.TextboxX_fensaroAll();
-            this.CodeMeli = new FensaroTextbox.TextboxX_fensaroAll();
-            this.Famili = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Telphon = new fensaro.TextboxX_fensaroAll();
+            this.CodeMeli = new fensaro.TextboxX_fensaroAll();
+            this.Famili = new fensaro.TextboxX_fensaroAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.Name = new FensaroTextbox.TextboxX_fensaroAll();
-            this.Address = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Name = new fensaro.TextboxX_fensaroAll();
+            this.Address = new fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.Id = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Id = new fensaro.TextboxX_fensaroAll();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -156,10 +156,10 @@ namespace Bravara
             this.Telphon.Location = new System.Drawing.Point(582, 32);
             this.Telphon.MaxLength = 15;
             this.Telphon.Name = "Telphon";
-            this.Telphon.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Telphon.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Telphon.Size = new System.Drawing.Size(137, 20);
             this.Telphon.TabIndex = 5;
-            this.Telphon.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.Telphon.TypeAll = fensaro.TypeAll.number;
             this.Telphon.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // CodeMeli
@@ -171,10 +171,10 @@ namespace Bravara
             this.CodeMeli.Location = new System.Drawing.Point(795, 32);
             this.CodeMeli.MaxLength = 10;
             this.CodeMeli.Name = "CodeMeli";
-            this.CodeMeli.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.CodeMeli.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.CodeMeli.Size = new System.Drawing.Size(137, 20);
             this.CodeMeli.TabIndex = 4;
-            this.CodeMeli.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.CodeMeli.TypeAll = fensaro.TypeAll.number;
             this.CodeMeli.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Famili
@@ -186,10 +186,10 @@ namespace Bravara
             this.Famili.Location = new System.Drawing.Point(20, 6);
             this.Famili.MaxLength = 50;
             this.Famili.Name = "Famili";
-            this.Famili.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Famili.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Famili.Size = new System.Drawing.Size(296, 20);
             this.Famili.TabIndex = 3;
-            this.Famili.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Famili.TypeAll = fensaro.TypeAll.Text;
             this.Famili.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX2
@@ -212,10 +212,10 @@ namespace Bravara
             this.Name.Location = new System.Drawing.Point(403, 6);
             this.Name.MaxLength = 50;
             this.Name.Name = "Name";
-            this.Name.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Name.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Name.Size = new System.Drawing.Size(316, 20);
             this.Name.TabIndex = 2;
-            this.Name.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Name.TypeAll = fensaro.TypeAll.Text;
             this.Name.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Address
@@ -227,10 +227,10 @@ namespace Bravara
             this.Address.Location = new System.Drawing.Point(20, 58);
             this.Address.MaxLength = 500;
             this.Address.Name = "Address";
-            this.Address.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Address.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Address.Size = new System.Drawing.Size(912, 20);
             this.Address.TabIndex = 6;
-            this.Address.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Address.TypeAll = fensaro.TypeAll.Text;
             this.Address.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Address.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Sharh_KeyDown);
             // 
@@ -265,10 +265,10 @@ namespace Bravara
             this.Id.Location = new System.Drawing.Point(795, 6);
             this.Id.MaxLength = 6;
             this.Id.Name = "Id";
-            this.Id.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.Id.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.Id.Size = new System.Drawing.Size(137, 20);
             this.Id.TabIndex = 1;
-            this.Id.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.Id.TypeAll = fensaro.TypeAll.Text;
             this.Id.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Id.TextChanged += new System.EventHandler(this.Id_TextChanged);
             // 
@@ -468,10 +468,10 @@ namespace Bravara
 
         internal DevComponents.DotNetBar.PanelEx PanelEx1;
         internal DevComponents.DotNetBar.Controls.GroupPanel GroupPanel2;
-        internal FensaroTextbox.TextboxX_fensaroAll Address;
+        internal fensaro.TextboxX_fensaroAll Address;
         internal DevComponents.DotNetBar.LabelX labelX4;
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll Id;
+        internal fensaro.TextboxX_fensaroAll Id;
         internal Janus.Windows.GridEX.GridEX Dg;
         internal System.Windows.Forms.BindingNavigator BindingNavigator1;
         internal System.Windows.Forms.ToolStripSeparator BindingNavigatorSeparator;
@@ -484,12 +484,12 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripButton HelpToolStripButton;
         internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll Name;
+        internal fensaro.TextboxX_fensaroAll Name;
         internal DevComponents.DotNetBar.LabelX labelX8;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal FensaroTextbox.TextboxX_fensaroAll Telphon;
-        internal FensaroTextbox.TextboxX_fensaroAll CodeMeli;
-        internal FensaroTextbox.TextboxX_fensaroAll Famili;
+        internal fensaro.TextboxX_fensaroAll Telphon;
+        internal fensaro.TextboxX_fensaroAll CodeMeli;
+        internal fensaro.TextboxX_fensaroAll Famili;
         internal DevComponents.DotNetBar.LabelX labelX3;
         private System.Windows.Forms.ToolStripButton BtnE;
         private System.Windows.Forms.CheckBox checkBox1;

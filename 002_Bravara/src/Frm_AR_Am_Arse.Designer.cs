@@ -43,17 +43,17 @@ namespace Bravara
                 this.toolStripMenuItem2 = new System.Windows.Forms.ToolStripMenuItem();
                 this.tabControl2 = new DevComponents.DotNetBar.TabControl();
                 this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
-                this.TNameZarayeb = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TNameZarayeb = new fensaro.TextboxX_fensaroAll();
                 this.labelX7 = new DevComponents.DotNetBar.LabelX();
-                this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-                this.TDateEtebar = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TId = new fensaro.TextboxX_fensaroAll();
+                this.TDateEtebar = new fensaro.TextboxX_fensaroAll();
                 this.labelX6 = new DevComponents.DotNetBar.LabelX();
-                this.TDateEjra = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TDateEjra = new fensaro.TextboxX_fensaroAll();
                 this.labelX5 = new DevComponents.DotNetBar.LabelX();
-                this.TDatesodur = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TDatesodur = new fensaro.TextboxX_fensaroAll();
                 this.labelX1 = new DevComponents.DotNetBar.LabelX();
-                this.TName = new FensaroTextbox.TextboxX_fensaroAll();
-                this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TName = new fensaro.TextboxX_fensaroAll();
+                this.TSharh = new fensaro.TextboxX_fensaroAll();
                 this.labelX15 = new DevComponents.DotNetBar.LabelX();
                 this.labelX3 = new DevComponents.DotNetBar.LabelX();
                 this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -62,17 +62,17 @@ namespace Bravara
                 this.DgDaftarche = new Janus.Windows.GridEX.GridEX();
                 this.tabControl3 = new DevComponents.DotNetBar.TabControl();
                 this.tabControlPanel4 = new DevComponents.DotNetBar.TabControlPanel();
-                this.TIdD = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TIdD = new fensaro.TextboxX_fensaroAll();
                 this.labelX4 = new DevComponents.DotNetBar.LabelX();
-                this.TNameBlok = new FensaroTextbox.TextboxX_fensaroAll();
-                this.TIdBlok = new FensaroTextbox.TextboxX_fensaroAll();
-                this.TSharhD = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TNameBlok = new fensaro.TextboxX_fensaroAll();
+                this.TIdBlok = new fensaro.TextboxX_fensaroAll();
+                this.TSharhD = new fensaro.TextboxX_fensaroAll();
                 this.labelX2 = new DevComponents.DotNetBar.LabelX();
-                this.TMablagh = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TMablagh = new fensaro.TextboxX_fensaroAll();
                 this.labelX9 = new DevComponents.DotNetBar.LabelX();
-                this.TNameZirblok = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TNameZirblok = new fensaro.TextboxX_fensaroAll();
                 this.labelX10 = new DevComponents.DotNetBar.LabelX();
-                this.TIdZirBlok = new FensaroTextbox.TextboxX_fensaroAll();
+                this.TIdZirBlok = new fensaro.TextboxX_fensaroAll();
                 this.labelX16 = new DevComponents.DotNetBar.LabelX();
                 this.tabItem4 = new DevComponents.DotNetBar.TabItem(this.components);
                 this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -283,10 +283,10 @@ namespace Bravara
                 this.TNameZarayeb.Location = new System.Drawing.Point(98, 34);
                 this.TNameZarayeb.MaxLength = 200;
                 this.TNameZarayeb.Name = "TNameZarayeb";
-                this.TNameZarayeb.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TNameZarayeb.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TNameZarayeb.Size = new System.Drawing.Size(163, 20);
                 this.TNameZarayeb.TabIndex = 5;
-                this.TNameZarayeb.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TNameZarayeb.TypeAll = fensaro.TypeAll.نام;
                 this.TNameZarayeb.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TNameZarayeb.WatermarkText = "انتخاب با F1";
                 this.TNameZarayeb.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNameZarayeb_KeyDown);
@@ -314,10 +314,10 @@ namespace Bravara
                 this.TId.Location = new System.Drawing.Point(944, 8);
                 this.TId.MaxLength = 10;
                 this.TId.Name = "TId";
-                this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.همه_مجاز_هستند;
+                this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.همه_مجاز_هستند;
                 this.TId.Size = new System.Drawing.Size(27, 20);
                 this.TId.TabIndex = 232;
-                this.TId.TypeAll = FensaroTextbox.TypeAll.عدد_صحیح_مثبت;
+                this.TId.TypeAll = fensaro.TypeAll.عدد_صحیح_مثبت;
                 this.TId.Visible = false;
                 this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -331,10 +331,10 @@ namespace Bravara
                 this.TDateEtebar.Location = new System.Drawing.Point(353, 34);
                 this.TDateEtebar.MaxLength = 10;
                 this.TDateEtebar.Name = "TDateEtebar";
-                this.TDateEtebar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.همه_مجاز_هستند;
+                this.TDateEtebar.NoeEjbariAll = fensaro.NoeEjbariAll.همه_مجاز_هستند;
                 this.TDateEtebar.Size = new System.Drawing.Size(94, 20);
                 this.TDateEtebar.TabIndex = 4;
-                this.TDateEtebar.TypeAll = FensaroTextbox.TypeAll.تاریخ;
+                this.TDateEtebar.TypeAll = fensaro.TypeAll.تاریخ;
                 this.TDateEtebar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // labelX6
@@ -357,10 +357,10 @@ namespace Bravara
                 this.TDateEjra.Location = new System.Drawing.Point(559, 34);
                 this.TDateEjra.MaxLength = 10;
                 this.TDateEjra.Name = "TDateEjra";
-                this.TDateEjra.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TDateEjra.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TDateEjra.Size = new System.Drawing.Size(94, 20);
                 this.TDateEjra.TabIndex = 3;
-                this.TDateEjra.TypeAll = FensaroTextbox.TypeAll.تاریخ;
+                this.TDateEjra.TypeAll = fensaro.TypeAll.تاریخ;
                 this.TDateEjra.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // labelX5
@@ -383,10 +383,10 @@ namespace Bravara
                 this.TDatesodur.Location = new System.Drawing.Point(756, 34);
                 this.TDatesodur.MaxLength = 10;
                 this.TDatesodur.Name = "TDatesodur";
-                this.TDatesodur.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TDatesodur.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TDatesodur.Size = new System.Drawing.Size(94, 20);
                 this.TDatesodur.TabIndex = 2;
-                this.TDatesodur.TypeAll = FensaroTextbox.TypeAll.تاریخ;
+                this.TDatesodur.TypeAll = fensaro.TypeAll.تاریخ;
                 this.TDatesodur.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // labelX1
@@ -409,10 +409,10 @@ namespace Bravara
                 this.TName.Location = new System.Drawing.Point(98, 8);
                 this.TName.MaxLength = 200;
                 this.TName.Name = "TName";
-                this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TName.Size = new System.Drawing.Size(752, 20);
                 this.TName.TabIndex = 1;
-                this.TName.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TName.TypeAll = fensaro.TypeAll.نام;
                 this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // TSharh
@@ -424,10 +424,10 @@ namespace Bravara
                 this.TSharh.Location = new System.Drawing.Point(98, 60);
                 this.TSharh.MaxLength = 200;
                 this.TSharh.Name = "TSharh";
-                this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.همه_مجاز_هستند;
+                this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.همه_مجاز_هستند;
                 this.TSharh.Size = new System.Drawing.Size(752, 20);
                 this.TSharh.TabIndex = 6;
-                this.TSharh.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TSharh.TypeAll = fensaro.TypeAll.نام;
                 this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
                 // 
@@ -564,10 +564,10 @@ namespace Bravara
                 this.TIdD.Location = new System.Drawing.Point(940, 4);
                 this.TIdD.MaxLength = 10;
                 this.TIdD.Name = "TIdD";
-                this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.همه_مجاز_هستند;
+                this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.همه_مجاز_هستند;
                 this.TIdD.Size = new System.Drawing.Size(27, 20);
                 this.TIdD.TabIndex = 231;
-                this.TIdD.TypeAll = FensaroTextbox.TypeAll.عدد_صحیح_مثبت;
+                this.TIdD.TypeAll = fensaro.TypeAll.عدد_صحیح_مثبت;
                 this.TIdD.Visible = false;
                 this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -593,10 +593,10 @@ namespace Bravara
                 this.TNameBlok.Location = new System.Drawing.Point(193, 24);
                 this.TNameBlok.MaxLength = 200;
                 this.TNameBlok.Name = "TNameBlok";
-                this.TNameBlok.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TNameBlok.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TNameBlok.Size = new System.Drawing.Size(470, 20);
                 this.TNameBlok.TabIndex = 228;
-                this.TNameBlok.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TNameBlok.TypeAll = fensaro.TypeAll.نام;
                 this.TNameBlok.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // TIdBlok
@@ -609,10 +609,10 @@ namespace Bravara
                 this.TIdBlok.Location = new System.Drawing.Point(663, 24);
                 this.TIdBlok.MaxLength = 150;
                 this.TIdBlok.Name = "TIdBlok";
-                this.TIdBlok.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TIdBlok.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TIdBlok.Size = new System.Drawing.Size(103, 20);
                 this.TIdBlok.TabIndex = 227;
-                this.TIdBlok.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TIdBlok.TypeAll = fensaro.TypeAll.نام;
                 this.TIdBlok.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // TSharhD
@@ -624,10 +624,10 @@ namespace Bravara
                 this.TSharhD.Location = new System.Drawing.Point(193, 76);
                 this.TSharhD.MaxLength = 200;
                 this.TSharhD.Name = "TSharhD";
-                this.TSharhD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.همه_مجاز_هستند;
+                this.TSharhD.NoeEjbariAll = fensaro.NoeEjbariAll.همه_مجاز_هستند;
                 this.TSharhD.Size = new System.Drawing.Size(573, 20);
                 this.TSharhD.TabIndex = 3;
-                this.TSharhD.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TSharhD.TypeAll = fensaro.TypeAll.نام;
                 this.TSharhD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TSharhD.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhD_KeyDown);
                 // 
@@ -651,10 +651,10 @@ namespace Bravara
                 this.TMablagh.Location = new System.Drawing.Point(626, 50);
                 this.TMablagh.MaxLength = 15;
                 this.TMablagh.Name = "TMablagh";
-                this.TMablagh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TMablagh.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TMablagh.Size = new System.Drawing.Size(140, 20);
                 this.TMablagh.TabIndex = 2;
-                this.TMablagh.TypeAll = FensaroTextbox.TypeAll.مبلغ;
+                this.TMablagh.TypeAll = fensaro.TypeAll.مبلغ;
                 this.TMablagh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TMablagh.WatermarkText = "به ریال";
                 // 
@@ -679,10 +679,10 @@ namespace Bravara
                 this.TNameZirblok.Location = new System.Drawing.Point(193, -2);
                 this.TNameZirblok.MaxLength = 200;
                 this.TNameZirblok.Name = "TNameZirblok";
-                this.TNameZirblok.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TNameZirblok.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TNameZirblok.Size = new System.Drawing.Size(470, 20);
                 this.TNameZirblok.TabIndex = 222;
-                this.TNameZirblok.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TNameZirblok.TypeAll = fensaro.TypeAll.نام;
                 this.TNameZirblok.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 // 
                 // labelX10
@@ -705,10 +705,10 @@ namespace Bravara
                 this.TIdZirBlok.Location = new System.Drawing.Point(663, -2);
                 this.TIdZirBlok.MaxLength = 150;
                 this.TIdZirBlok.Name = "TIdZirBlok";
-                this.TIdZirBlok.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.مقدار_وارد_شود;
+                this.TIdZirBlok.NoeEjbariAll = fensaro.NoeEjbariAll.مقدار_وارد_شود;
                 this.TIdZirBlok.Size = new System.Drawing.Size(103, 20);
                 this.TIdZirBlok.TabIndex = 1;
-                this.TIdZirBlok.TypeAll = FensaroTextbox.TypeAll.نام;
+                this.TIdZirBlok.TypeAll = fensaro.TypeAll.نام;
                 this.TIdZirBlok.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
                 this.TIdZirBlok.WatermarkText = "انتخاب با F1";
                 this.TIdZirBlok.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TIdZirBlok_KeyDown);
@@ -921,7 +921,7 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
         private DevComponents.DotNetBar.TabControl tabControl2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal DevComponents.DotNetBar.LabelX labelX3;
         private DevComponents.DotNetBar.TabItem tabItem3;
         private DevComponents.DotNetBar.TabItem tabItem1;
@@ -931,31 +931,31 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel4;
         private DevComponents.DotNetBar.TabItem tabItem4;
         private DevComponents.DotNetBar.TabItem tabItem2;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TName;
         internal DevComponents.DotNetBar.LabelX labelX15;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameBlok;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdBlok;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhD;
+        internal fensaro.TextboxX_fensaroAll TNameBlok;
+        internal fensaro.TextboxX_fensaroAll TIdBlok;
+        internal fensaro.TextboxX_fensaroAll TSharhD;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TMablagh;
+        internal fensaro.TextboxX_fensaroAll TMablagh;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameZirblok;
+        internal fensaro.TextboxX_fensaroAll TNameZirblok;
         internal DevComponents.DotNetBar.LabelX labelX10;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdZirBlok;
+        internal fensaro.TextboxX_fensaroAll TIdZirBlok;
         internal DevComponents.DotNetBar.LabelX labelX16;
         internal Janus.Windows.GridEX.GridEX Dg;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateEtebar;
+        internal fensaro.TextboxX_fensaroAll TDateEtebar;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateEjra;
+        internal fensaro.TextboxX_fensaroAll TDateEjra;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TDatesodur;
+        internal fensaro.TextboxX_fensaroAll TDatesodur;
         internal DevComponents.DotNetBar.LabelX labelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdD;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TIdD;
+        internal fensaro.TextboxX_fensaroAll TId;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         private System.Windows.Forms.ToolStripLabel TitleLabel;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameZarayeb;
+        internal fensaro.TextboxX_fensaroAll TNameZarayeb;
         internal DevComponents.DotNetBar.LabelX labelX7;
             internal System.Windows.Forms.ContextMenuStrip ContextMenuStrip1;
             internal System.Windows.Forms.ToolStripSeparator ToolStripSeparator6;

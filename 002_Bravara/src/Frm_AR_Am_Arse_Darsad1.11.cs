@@ -3,7 +3,7 @@ using System.Data;
 using System.Windows.Forms;
 using Fensaro;
 using FensaroControl;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar.Controls;
 
 namespace Bravara

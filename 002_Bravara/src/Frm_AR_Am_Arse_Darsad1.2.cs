@@ -63,10 +63,10 @@ namespace Bravara
             this.TIdZarib.Location = new System.Drawing.Point(933, 43);
             this.TIdZarib.MaxLength = 10;
             this.TIdZarib.Name = "TIdZarib";
-            this.TIdZarib.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.TIdZarib.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.TIdZarib.Size = new System.Drawing.Size(48, 20);
             this.TIdZarib.TabIndex = 230;
-            this.TIdZarib.TypeAll = FensaroTextbox.TypeAll.Adadi_bedonemaghadirmanfi;
+            this.TIdZarib.TypeAll = fensaro.TypeAll.Adadi_bedonemaghadirmanfi;
             this.TIdZarib.Visible = false;
             this.TIdZarib.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             this.TIdZarib.TextChanged += new System.EventHandler(this.TIdZarib_TextChanged);
@@ -91,10 +91,10 @@ namespace Bravara
             this.Tarikh_Ta.Location = new System.Drawing.Point(195, 54);
             this.Tarikh_Ta.MaxLength = 9;
             this.Tarikh_Ta.Name = "Tarikh_Ta";
-            this.Tarikh_Ta.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.Tarikh_Ta.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.Tarikh_Ta.Size = new System.Drawing.Size(137, 20);
             this.Tarikh_Ta.TabIndex = 3;
-            this.Tarikh_Ta.TypeAll = FensaroTextbox.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
+            this.Tarikh_Ta.TypeAll = fensaro.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
             this.Tarikh_Ta.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX104
@@ -118,10 +118,10 @@ namespace Bravara
             this.Tarikh_Az.Location = new System.Drawing.Point(415, 54);
             this.Tarikh_Az.MaxLength = 9;
             this.Tarikh_Az.Name = "Tarikh_Az";
-            this.Tarikh_Az.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Elzamikhersousa;
+            this.Tarikh_Az.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.Tarikh_Az.Size = new System.Drawing.Size(137, 20);
             this.Tarikh_Az.TabIndex = 2;
-            this.Tarikh_Az.TypeAll = FensaroTextbox.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
+            this.Tarikh_Az.TypeAll = fensaro.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
             this.Tarikh_Az.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX108
@@ -144,10 +144,10 @@ namespace Bravara
             this.SharhZA.Location = new System.Drawing.Point(195, 79);
             this.SharhZA.MaxLength = 200;
             this.SharhZA.Name = "SharhZA";
-            this.SharhZA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.SharhZA.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.SharhZA.Size = new System.Drawing.Size(565, 20);
             this.SharhZA.TabIndex = 4;
-            this.SharhZA.TypeAll = FensaroTextbox.TypeAll.Motn;
+            this.SharhZA.TypeAll = fensaro.TypeAll.Motn;
             this.SharhZA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             this.SharhZA.KeyDown += new System.Windows.Forms.KeyEventHandler(this.SharhZA_KeyDown);
             // 
@@ -171,11 +171,11 @@ namespace Bravara
             this.DarsadZ.Location = new System.Drawing.Point(701, 55);
             this.DarsadZ.MaxLength = 5;
             this.DarsadZ.Name = "DarsadZ";
-            this.DarsadZ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Elzamikhersousa;
+            this.DarsadZ.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.DarsadZ.ShortcutsEnabled = false;
             this.DarsadZ.Size = new System.Drawing.Size(59, 20);
             this.DarsadZ.TabIndex = 1;
-            this.DarsadZ.TypeAll = FensaroTextbox.TypeAll.Motn;
+            this.DarsadZ.TypeAll = fensaro.TypeAll.Motn;
             this.DarsadZ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             this.DarsadZ.Leave += new System.EventHandler(this.DarsadZ_Leave);
             this.DarsadZ.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.DarsadZ_KeyPress);
@@ -389,10 +389,10 @@ namespace Bravara
             this.TIdGOR.Location = new System.Drawing.Point(934, 43);
             this.TIdGOR.MaxLength = 10;
             this.TIdGOR.Name = "TIdGOR";
-            this.TIdGOR.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.TIdGOR.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.TIdGOR.Size = new System.Drawing.Size(48, 20);
             this.TIdGOR.TabIndex = 230;
-            this.TIdGOR.TypeAll = FensaroTextbox.TypeAll.Adadi_bedonemaghadirmanfi;
+            this.TIdGOR.TypeAll = fensaro.TypeAll.Adadi_bedonemaghadirmanfi;
             this.TIdGOR.Visible = false;
             this.TIdGOR.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             this.TIdGOR.TextChanged += new System.EventHandler(this.TIdGOR_TextChanged);
@@ -406,10 +406,10 @@ namespace Bravara
             this.DateTaD.Location = new System.Drawing.Point(196, 54);
             this.DateTaD.MaxLength = 9;
             this.DateTaD.Name = "DateTaD";
-            this.DateTaD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.DateTaD.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.DateTaD.Size = new System.Drawing.Size(137, 20);
             this.DateTaD.TabIndex = 5;
-            this.DateTaD.TypeAll = FensaroTextbox.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
+            this.DateTaD.TypeAll = fensaro.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
             this.DateTaD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX112
@@ -433,10 +433,10 @@ namespace Bravara
             this.DateAzD.Location = new System.Drawing.Point(416, 54);
             this.DateAzD.MaxLength = 9;
             this.DateAzD.Name = "DateAzD";
-            this.DateAzD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Elzamikhersousa;
+            this.DateAzD.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.DateAzD.Size = new System.Drawing.Size(137, 20);
             this.DateAzD.TabIndex = 4;
-            this.DateAzD.TypeAll = FensaroTextbox.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
+            this.DateAzD.TypeAll = fensaro.TypeAll.TarikhShamsi__Saate_1395_11_21______15_25;
             this.DateAzD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX113
@@ -459,10 +459,10 @@ namespace Bravara
             this.SharhD.Location = new System.Drawing.Point(196, 79);
             this.SharhD.MaxLength = 200;
             this.SharhD.Name = "SharhD";
-            this.SharhD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Hichkodam;
+            this.SharhD.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.SharhD.Size = new System.Drawing.Size(565, 20);
             this.SharhD.TabIndex = 6;
-            this.SharhD.TypeAll = FensaroTextbox.TypeAll.Motn;
+            this.SharhD.TypeAll = fensaro.TypeAll.Motn;
             this.SharhD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX114
@@ -485,11 +485,11 @@ namespace Bravara
             this.MablaghD.Location = new System.Drawing.Point(631, 55);
             this.MablaghD.MaxLength = 15;
             this.MablaghD.Name = "MablaghD";
-            this.MablaghD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Elzamikhersousa;
+            this.MablaghD.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.MablaghD.ShortcutsEnabled = false;
             this.MablaghD.Size = new System.Drawing.Size(130, 20);
             this.MablaghD.TabIndex = 3;
-            this.MablaghD.TypeAll = FensaroTextbox.TypeAll.Mablagh_OnlyPlus;
+            this.MablaghD.TypeAll = fensaro.TypeAll.Mablagh_OnlyPlus;
             this.MablaghD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.AlwaysVisible;
             // 
             // labelX115

@@ -4,7 +4,7 @@ using System.Linq;
 using System.Windows.Forms;
 using Janus.Windows.GridEX;
 using FarsiMessageBox;
-using FensaroTextbox;
+using fensaro;
 
 namespace Bravara
 {

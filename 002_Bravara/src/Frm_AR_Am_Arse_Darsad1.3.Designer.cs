@@ -10,7 +10,7 @@ namespace Bravara
             Janus.Windows.GridEX.GridEXLayout DgTafkikArse_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             Janus.Windows.GridEX.GridEXLayout DgHaf_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
 
-            this.TSharhVn.TypeAll = ChekadTextbox.TypeAll.Rtl;
+            this.TSharhVn.TypeAll = fensaro.TypeAll.Rtl;
             this.TSharhVn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhVn.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
 
@@ -30,10 +30,10 @@ namespace Bravara
             this.TIdVn.Location = new System.Drawing.Point(974, 4);
             this.TIdVn.MaxLength = 10;
             this.TIdVn.Name = "TIdVn";
-            this.TIdVn.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TIdVn.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TIdVn.Size = new System.Drawing.Size(48, 20);
             this.TIdVn.TabIndex = 271;
-            this.TIdVn.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TIdVn.TypeAll = fensaro.TypeAll.Numeric;
             this.TIdVn.Visible = false;
             this.TIdVn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdVn.TextChanged += new System.EventHandler(this.TIdVn_TextChanged);
@@ -141,10 +141,10 @@ namespace Bravara
             this.TMabJarime.Location = new System.Drawing.Point(197, 61);
             this.TMabJarime.MaxLength = 18;
             this.TMabJarime.Name = "TMabJarime";
-            this.TMabJarime.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TMabJarime.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TMabJarime.Size = new System.Drawing.Size(154, 20);
             this.TMabJarime.TabIndex = 331;
-            this.TMabJarime.TypeAll = ChekadTextbox.TypeAll.Floating;
+            this.TMabJarime.TypeAll = fensaro.TypeAll.Floating;
             this.TMabJarime.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.labelX65.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -164,10 +164,10 @@ namespace Bravara
             this.TDateTaA1.Location = new System.Drawing.Point(522, 34);
             this.TDateTaA1.MaxLength = 10;
             this.TDateTaA1.Name = "TDateTaA1";
-            this.TDateTaA1.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TDateTaA1.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TDateTaA1.Size = new System.Drawing.Size(78, 20);
             this.TDateTaA1.TabIndex = 327;
-            this.TDateTaA1.TypeAll = ChekadTextbox.TypeAll.Telephone;
+            this.TDateTaA1.TypeAll = fensaro.TypeAll.Telephone;
             this.TDateTaA1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.labelX66.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -196,10 +196,10 @@ namespace Bravara
             this.TDateAsA1.Location = new System.Drawing.Point(684, 34);
             this.TDateAsA1.MaxLength = 10;
             this.TDateAsA1.Name = "TDateAsA1";
-            this.TDateAsA1.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TDateAsA1.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TDateAsA1.Size = new System.Drawing.Size(78, 20);
             this.TDateAsA1.TabIndex = 326;
-            this.TDateAsA1.TypeAll = ChekadTextbox.TypeAll.Telephone;
+            this.TDateAsA1.TypeAll = fensaro.TypeAll.Telephone;
             this.TDateAsA1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.TMOhitBTa.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -209,10 +209,10 @@ namespace Bravara
             this.TMOhitBTa.Location = new System.Drawing.Point(197, 34);
             this.TMOhitBTa.MaxLength = 6;
             this.TMOhitBTa.Name = "TMOhitBTa";
-            this.TMOhitBTa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TMOhitBTa.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TMOhitBTa.Size = new System.Drawing.Size(63, 20);
             this.TMOhitBTa.TabIndex = 329;
-            this.TMOhitBTa.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TMOhitBTa.TypeAll = fensaro.TypeAll.Numeric;
             this.TMOhitBTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.labelX69.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -232,10 +232,10 @@ namespace Bravara
             this.TMOhitBAs.Location = new System.Drawing.Point(288, 34);
             this.TMOhitBAs.MaxLength = 6;
             this.TMOhitBAs.Name = "TMOhitBAs";
-            this.TMOhitBAs.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TMOhitBAs.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TMOhitBAs.Size = new System.Drawing.Size(63, 20);
             this.TMOhitBAs.TabIndex = 328;
-            this.TMOhitBAs.TypeAll = ChekadTextbox.TypeAll.Ltr;
+            this.TMOhitBAs.TypeAll = fensaro.TypeAll.Ltr;
             this.TMOhitBAs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.labelX70.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -254,10 +254,10 @@ namespace Bravara
             this.TSharhGderakht.Location = new System.Drawing.Point(197, 88);
             this.TSharhGderakht.MaxLength = 150;
             this.TSharhGderakht.Name = "TSharhGderakht";
-            this.TSharhGderakht.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TSharhGderakht.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TSharhGderakht.Size = new System.Drawing.Size(565, 20);
             this.TSharhGderakht.TabIndex = 332;
-            this.TSharhGderakht.TypeAll = ChekadTextbox.TypeAll.Rtl;
+            this.TSharhGderakht.TypeAll = fensaro.TypeAll.Rtl;
             this.TSharhGderakht.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhGderakht.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
 
@@ -277,10 +277,10 @@ namespace Bravara
             this.TMabAsle.Location = new System.Drawing.Point(522, 61);
             this.TMabAsle.MaxLength = 18;
             this.TMabAsle.Name = "TMabAsle";
-            this.TMabAsle.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TMabAsle.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TMabAsle.Size = new System.Drawing.Size(240, 20);
             this.TMabAsle.TabIndex = 330;
-            this.TMabAsle.TypeAll = ChekadTextbox.TypeAll.Floating;
+            this.TMabAsle.TypeAll = fensaro.TypeAll.Floating;
             this.TMabAsle.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             this.labelX72.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -299,10 +299,10 @@ namespace Bravara
             this.TIdGDr.Location = new System.Drawing.Point(974, 4);
             this.TIdGDr.MaxLength = 10;
             this.TIdGDr.Name = "TIdGDr";
-            this.TIdGDr.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TIdGDr.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TIdGDr.Size = new System.Drawing.Size(48, 20);
             this.TIdGDr.TabIndex = 271;
-            this.TIdGDr.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TIdGDr.TypeAll = fensaro.TypeAll.Numeric;
             this.TIdGDr.Visible = false;
             this.TIdGDr.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdGDr.TextChanged += new System.EventHandler(this.TIdGDr_TextChanged);
@@ -471,10 +471,10 @@ namespace Bravara
             this.TDateTaA2.Location = new System.Drawing.Point(212, 32);
             this.TDateTaA2.MaxLength = 10;
             this.TDateTaA2.Name = "TDateTaA2";
-            this.TDateTaA2.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TDateTaA2.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TDateTaA2.Size = new System.Drawing.Size(78, 20);
             this.TDateTaA2.TabIndex = 348;
-            this.TDateTaA2.TypeAll = ChekadTextbox.TypeAll.Telephone;
+            this.TDateTaA2.TypeAll = fensaro.TypeAll.Telephone;
             this.TDateTaA2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX79
             this.labelX79.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -503,10 +503,10 @@ namespace Bravara
             this.TDateAsA2.Location = new System.Drawing.Point(374, 32);
             this.TDateAsA2.MaxLength = 10;
             this.TDateAsA2.Name = "TDateAsA2";
-            this.TDateAsA2.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TDateAsA2.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TDateAsA2.Size = new System.Drawing.Size(78, 20);
             this.TDateAsA2.TabIndex = 347;
-            this.TDateAsA2.TypeAll = ChekadTextbox.TypeAll.Telephone;
+            this.TDateAsA2.TypeAll = fensaro.TypeAll.Telephone;
             this.TDateAsA2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // TMetrazTa
             this.TMetrazTa.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -516,10 +516,10 @@ namespace Bravara
             this.TMetrazTa.Location = new System.Drawing.Point(537, 57);
             this.TMetrazTa.MaxLength = 6;
             this.TMetrazTa.Name = "TMetrazTa";
-            this.TMetrazTa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TMetrazTa.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TMetrazTa.Size = new System.Drawing.Size(78, 20);
             this.TMetrazTa.TabIndex = 350;
-            this.TMetrazTa.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TMetrazTa.TypeAll = fensaro.TypeAll.Numeric;
             this.TMetrazTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX81
             this.labelX81.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -539,10 +539,10 @@ namespace Bravara
             this.TMetrazAs.Location = new System.Drawing.Point(699, 60);
             this.TMetrazAs.MaxLength = 6;
             this.TMetrazAs.Name = "TMetrazAs";
-            this.TMetrazAs.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TMetrazAs.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TMetrazAs.Size = new System.Drawing.Size(78, 20);
             this.TMetrazAs.TabIndex = 349;
-            this.TMetrazAs.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TMetrazAs.TypeAll = fensaro.TypeAll.Numeric;
             this.TMetrazAs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX82
             this.labelX82.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -561,10 +561,10 @@ namespace Bravara
             this.TSharhTafkikarse.Location = new System.Drawing.Point(212, 92);
             this.TSharhTafkikarse.MaxLength = 150;
             this.TSharhTafkikarse.Name = "TSharhTafkikarse";
-            this.TSharhTafkikarse.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TSharhTafkikarse.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TSharhTafkikarse.Size = new System.Drawing.Size(565, 20);
             this.TSharhTafkikarse.TabIndex = 352;
-            this.TSharhTafkikarse.TypeAll = ChekadTextbox.TypeAll.Rtl;
+            this.TSharhTafkikarse.TypeAll = fensaro.TypeAll.Rtl;
             this.TSharhTafkikarse.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhTafkikarse.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // labelX83
@@ -584,10 +584,10 @@ namespace Bravara
             this.TDarsadTafkikarse.Location = new System.Drawing.Point(212, 60);
             this.TDarsadTafkikarse.MaxLength = 6;
             this.TDarsadTafkikarse.Name = "TDarsadTafkikarse";
-            this.TDarsadTafkikarse.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Miness;
+            this.TDarsadTafkikarse.NoeEjbariAll = fensaro.NoeEjbariAll.Miness;
             this.TDarsadTafkikarse.Size = new System.Drawing.Size(78, 20);
             this.TDarsadTafkikarse.TabIndex = 351;
-            this.TDarsadTafkikarse.TypeAll = ChekadTextbox.TypeAll.Rtl;
+            this.TDarsadTafkikarse.TypeAll = fensaro.TypeAll.Rtl;
             this.TDarsadTafkikarse.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDarsadTafkikarse.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDarsadTafkikarse_KeyPress);
             // labelX84
@@ -607,10 +607,10 @@ namespace Bravara
             this.TIdTafkikArse.Location = new System.Drawing.Point(974, 4);
             this.TIdTafkikArse.MaxLength = 10;
             this.TIdTafkikArse.Name = "TIdTafkikArse";
-            this.TIdTafkikArse.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Add;
+            this.TIdTafkikArse.NoeEjbariAll = fensaro.NoeEjbariAll.Add;
             this.TIdTafkikArse.Size = new System.Drawing.Size(48, 20);
             this.TIdTafkikArse.TabIndex = 271;
-            this.TIdTafkikArse.TypeAll = ChekadTextbox.TypeAll.Numeric;
+            this.TIdTafkikArse.TypeAll = fensaro.TypeAll.Numeric;
             this.TIdTafkikArse.Visible = false;
             this.TIdTafkikArse.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdTafkikArse.TextChanged += new System.EventHandler(this.TIdTafkikArse_TextChanged);

@@ -10,7 +10,7 @@ namespace Bravara
     {
         #region public
         #endregion
-        internal FensaroTextbox.TextboxX_fensaroAll TDeh;
+        internal fensaro.TextboxX_fensaroAll TDeh;
         private System.ComponentModel.IContainer components = null;
         public int dgcount = 0; public int CodeList = 0;
         public string ZaribFlag = "0";

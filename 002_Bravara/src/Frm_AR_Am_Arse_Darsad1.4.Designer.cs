@@ -34,10 +34,10 @@ namespace Bravara
             this.ZPSH.Location = new System.Drawing.Point(46, 83);
             this.ZPSH.MaxLength = 6;
             this.ZPSH.Name = "ZPSH";
-            this.ZPSH.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZPSH.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZPSH.Size = new System.Drawing.Size(51, 20);
             this.ZPSH.TabIndex = 267;
-            this.ZPSH.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZPSH.TypeAll = fensaro.TypeAll.number;
             this.ZPSH.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZPSH.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZPSH_KeyPress);
             // 
@@ -61,10 +61,10 @@ namespace Bravara
             this.ZPBH.Location = new System.Drawing.Point(260, 83);
             this.ZPBH.MaxLength = 6;
             this.ZPBH.Name = "ZPBH";
-            this.ZPBH.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZPBH.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZPBH.Size = new System.Drawing.Size(51, 20);
             this.ZPBH.TabIndex = 266;
-            this.ZPBH.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZPBH.TypeAll = fensaro.TypeAll.number;
             this.ZPBH.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZPBH.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZPBH_KeyPress);
             // 
@@ -88,10 +88,10 @@ namespace Bravara
             this.TIdDP.Location = new System.Drawing.Point(974, 4);
             this.TIdDP.MaxLength = 10;
             this.TIdDP.Name = "TIdDP";
-            this.TIdDP.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.TIdDP.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.TIdDP.Size = new System.Drawing.Size(48, 20);
             this.TIdDP.TabIndex = 271;
-            this.TIdDP.TypeAll = ChekadTextbox.TypeAll.TextFaAdadFreeSpace;
+            this.TIdDP.TypeAll = fensaro.TypeAll.TextFaAdadFreeSpace;
             this.TIdDP.Visible = false;
             this.TIdDP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdDP.TextChanged += new System.EventHandler(this.TIdDP_TextChanged);
@@ -134,10 +134,10 @@ namespace Bravara
             this.ZPS.Location = new System.Drawing.Point(445, 83);
             this.ZPS.MaxLength = 6;
             this.ZPS.Name = "ZPS";
-            this.ZPS.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZPS.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZPS.Size = new System.Drawing.Size(51, 20);
             this.ZPS.TabIndex = 265;
-            this.ZPS.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZPS.TypeAll = fensaro.TypeAll.number;
             this.ZPS.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZPS.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZPS_KeyPress);
             // 
@@ -183,10 +183,10 @@ namespace Bravara
             this.ZPB.Location = new System.Drawing.Point(665, 83);
             this.ZPB.MaxLength = 6;
             this.ZPB.Name = "ZPB";
-            this.ZPB.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZPB.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZPB.Size = new System.Drawing.Size(51, 20);
             this.ZPB.TabIndex = 264;
-            this.ZPB.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZPB.TypeAll = fensaro.TypeAll.number;
             this.ZPB.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZPB.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZPB_KeyPress);
             // 
@@ -199,10 +199,10 @@ namespace Bravara
             this.Sharh.Location = new System.Drawing.Point(46, 108);
             this.Sharh.MaxLength = 500;
             this.Sharh.Name = "Sharh";
-            this.Sharh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.Sharh.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.Sharh.Size = new System.Drawing.Size(847, 20);
             this.Sharh.TabIndex = 268;
-            this.Sharh.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.Sharh.TypeAll = fensaro.TypeAll.number;
             this.Sharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Sharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Sharh_KeyDown);
             // 
@@ -238,10 +238,10 @@ namespace Bravara
             this.ZTD.Location = new System.Drawing.Point(842, 83);
             this.ZTD.MaxLength = 6;
             this.ZTD.Name = "ZTD";
-            this.ZTD.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZTD.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZTD.Size = new System.Drawing.Size(51, 20);
             this.ZTD.TabIndex = 263;
-            this.ZTD.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZTD.TypeAll = fensaro.TypeAll.number;
             this.ZTD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZTD.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZTD_KeyPress);
             // 
@@ -254,10 +254,10 @@ namespace Bravara
             this.DateAs.Location = new System.Drawing.Point(785, 59);
             this.DateAs.MaxLength = 10;
             this.DateAs.Name = "DateAs";
-            this.DateAs.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.DateAs.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.DateAs.Size = new System.Drawing.Size(110, 20);
             this.DateAs.TabIndex = 259;
-            this.DateAs.TypeAll = ChekadTextbox.TypeAll.PDate;
+            this.DateAs.TypeAll = fensaro.TypeAll.PDate;
             this.DateAs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.DateAs.TextChanged += new System.EventHandler(this.textboxX_chekad11_TextChanged);
             // 
@@ -333,10 +333,10 @@ namespace Bravara
             this.ZTA.Location = new System.Drawing.Point(46, 59);
             this.ZTA.MaxLength = 6;
             this.ZTA.Name = "ZTA";
-            this.ZTA.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZTA.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZTA.Size = new System.Drawing.Size(51, 20);
             this.ZTA.TabIndex = 262;
-            this.ZTA.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZTA.TypeAll = fensaro.TypeAll.number;
             this.ZTA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZTA.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZTA_KeyPress);
             // 
@@ -443,10 +443,10 @@ namespace Bravara
             this.ZTH.Location = new System.Drawing.Point(260, 59);
             this.ZTH.MaxLength = 6;
             this.ZTH.Name = "ZTH";
-            this.ZTH.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.ZTH.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.ZTH.Size = new System.Drawing.Size(51, 20);
             this.ZTH.TabIndex = 261;
-            this.ZTH.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.ZTH.TypeAll = fensaro.TypeAll.number;
             this.ZTH.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.ZTH.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZTH_KeyPress);
             // 
@@ -470,10 +470,10 @@ namespace Bravara
             this.DateTa.Location = new System.Drawing.Point(445, 59);
             this.DateTa.MaxLength = 10;
             this.DateTa.Name = "DateTa";
-            this.DateTa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.DateTa.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.DateTa.Size = new System.Drawing.Size(110, 20);
             this.DateTa.TabIndex = 260;
-            this.DateTa.TypeAll = ChekadTextbox.TypeAll.PDate;
+            this.DateTa.TypeAll = fensaro.TypeAll.PDate;
             this.DateTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX17
@@ -666,10 +666,10 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(842, -4);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.TId.Size = new System.Drawing.Size(145, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = ChekadTextbox.TypeAll.TextFaAdadFreeSpace;
+            this.TId.TypeAll = fensaro.TypeAll.TextFaAdadFreeSpace;
             this.TId.Visible = false;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -683,10 +683,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(110, 41);
             this.TName.MaxLength = 200;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.NumericPorsant;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.NumericPorsant;
             this.TName.Size = new System.Drawing.Size(752, 20);
             this.TName.TabIndex = 2;
-            this.TName.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.TName.TypeAll = fensaro.TypeAll.number;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharh
@@ -698,10 +698,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(110, 65);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.TSharh.Size = new System.Drawing.Size(752, 20);
             this.TSharh.TabIndex = 3;
-            this.TSharh.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.TSharh.TypeAll = fensaro.TypeAll.number;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -873,10 +873,10 @@ namespace Bravara
             this.TDarsadTa.Location = new System.Drawing.Point(741, 61);
             this.TDarsadTa.MaxLength = 5;
             this.TDarsadTa.Name = "TDarsadTa";
-            this.TDarsadTa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.TDarsadTa.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.TDarsadTa.Size = new System.Drawing.Size(110, 20);
             this.TDarsadTa.TabIndex = 3;
-            this.TDarsadTa.TypeAll = ChekadTextbox.TypeAll.Number;
+            this.TDarsadTa.TypeAll = fensaro.TypeAll.number;
             this.TDarsadTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDarsadTa.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDarsadTa_KeyPress);
             // 
@@ -901,10 +901,10 @@ namespace Bravara
             this.TDateTaTa.Location = new System.Drawing.Point(111, 61);
             this.TDateTaTa.MaxLength = 10;
             this.TDateTaTa.Name = "TDateTaTa";
-            this.TDateTaTa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.TextAll;
+            this.TDateTaTa.NoeEjbariAll = fensaro.NoeEjbariAll.TextAll;
             this.TDateTaTa.Size = new System.Drawing.Size(83, 20);
             this.TDateTaTa.TabIndex = 5;
-            this.TDateTaTa.TypeAll = ChekadTextbox.TypeAll.PDate;
+            this.TDateTaTa.TypeAll = fensaro.TypeAll.PDate;
             this.TDateTaTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX31

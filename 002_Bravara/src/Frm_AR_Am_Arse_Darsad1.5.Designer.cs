@@ -110,10 +110,10 @@ namespace Bravara
             this.TDateAsTa.Location = new System.Drawing.Point(300, 61);
             this.TDateAsTa.MaxLength = 10;
             this.TDateAsTa.Name = "TDateAsTa";
-            this.TDateAsTa.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDateAsTa.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDateAsTa.Size = new System.Drawing.Size(83, 20);
             this.TDateAsTa.TabIndex = 4;
-            this.TDateAsTa.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateAsTa.TypeAll = fensaro.TypeAll.Date;
             this.TDateAsTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharhTa
@@ -125,10 +125,10 @@ namespace Bravara
             this.TSharhTa.Location = new System.Drawing.Point(111, 88);
             this.TSharhTa.MaxLength = 150;
             this.TSharhTa.Name = "TSharhTa";
-            this.TSharhTa.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharhTa.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharhTa.Size = new System.Drawing.Size(740, 20);
             this.TSharhTa.TabIndex = 6;
-            this.TSharhTa.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhTa.TypeAll = fensaro.TypeAll.Text;
             this.TSharhTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhTa.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -152,10 +152,10 @@ namespace Bravara
             this.TIdTk.Location = new System.Drawing.Point(974, 4);
             this.TIdTk.MaxLength = 10;
             this.TIdTk.Name = "TIdTk";
-            this.TIdTk.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TIdTk.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TIdTk.Size = new System.Drawing.Size(48, 20);
             this.TIdTk.TabIndex = 271;
-            this.TIdTk.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TIdTk.TypeAll = fensaro.TypeAll.number;
             this.TIdTk.Visible = false;
             this.TIdTk.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdTk.TextChanged += new System.EventHandler(this.TIdTk_TextChanged);
@@ -284,10 +284,10 @@ namespace Bravara
             this.TMabSVs.Location = new System.Drawing.Point(736, 61);
             this.TMabSVs.MaxLength = 12;
             this.TMabSVs.Name = "TMabSVs";
-            this.TMabSVs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabSVs.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabSVs.Size = new System.Drawing.Size(110, 20);
             this.TMabSVs.TabIndex = 2;
-            this.TMabSVs.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TMabSVs.TypeAll = fensaro.TypeAll.Money;
             this.TMabSVs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX43
@@ -310,10 +310,10 @@ namespace Bravara
             this.TDateTaVs.Location = new System.Drawing.Point(106, 61);
             this.TDateTaVs.MaxLength = 10;
             this.TDateTaVs.Name = "TDateTaVs";
-            this.TDateTaVs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDateTaVs.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDateTaVs.Size = new System.Drawing.Size(83, 20);
             this.TDateTaVs.TabIndex = 4;
-            this.TDateTaVs.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateTaVs.TypeAll = fensaro.TypeAll.Date;
             this.TDateTaVs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX44
@@ -535,10 +535,10 @@ namespace Bravara
             this.TDateAsVs.Location = new System.Drawing.Point(295, 61);
             this.TDateAsVs.MaxLength = 10;
             this.TDateAsVs.Name = "TDateAsVs";
-            this.TDateAsVs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDateAsVs.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDateAsVs.Size = new System.Drawing.Size(83, 20);
             this.TDateAsVs.TabIndex = 3;
-            this.TDateAsVs.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateAsVs.TypeAll = fensaro.TypeAll.Date;
             this.TDateAsVs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharhVs
@@ -550,10 +550,10 @@ namespace Bravara
             this.TSharhVs.Location = new System.Drawing.Point(106, 88);
             this.TSharhVs.MaxLength = 150;
             this.TSharhVs.Name = "TSharhVs";
-            this.TSharhVs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharhVs.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharhVs.Size = new System.Drawing.Size(740, 20);
             this.TSharhVs.TabIndex = 5;
-            this.TSharhVs.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhVs.TypeAll = fensaro.TypeAll.Text;
             this.TSharhVs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhVs.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -577,10 +577,10 @@ namespace Bravara
             this.TIdVs.Location = new System.Drawing.Point(974, 4);
             this.TIdVs.MaxLength = 10;
             this.TIdVs.Name = "TIdVs";
-            this.TIdVs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TIdVs.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TIdVs.Size = new System.Drawing.Size(48, 20);
             this.TIdVs.TabIndex = 271;
-            this.TIdVs.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TIdVs.TypeAll = fensaro.TypeAll.number;
             this.TIdVs.Visible = false;
             this.TIdVs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdVs.TextChanged += new System.EventHandler(this.TIdVs_TextChanged);
@@ -741,10 +741,10 @@ namespace Bravara
             this.TSharhA.Location = new System.Drawing.Point(287, 100);
             this.TSharhA.MaxLength = 150;
             this.TSharhA.Name = "TSharhA";
-            this.TSharhA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharhA.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharhA.Size = new System.Drawing.Size(392, 20);
             this.TSharhA.TabIndex = 279;
-            this.TSharhA.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhA.TypeAll = fensaro.TypeAll.Text;
             this.TSharhA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhA.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -779,10 +779,10 @@ namespace Bravara
             this.TDateTaA.Location = new System.Drawing.Point(287, 48);
             this.TDateTaA.MaxLength = 10;
             this.TDateTaA.Name = "TDateTaA";
-            this.TDateTaA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDateTaA.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDateTaA.Size = new System.Drawing.Size(105, 20);
             this.TDateTaA.TabIndex = 276;
-            this.TDateTaA.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateTaA.TypeAll = fensaro.TypeAll.Date;
             this.TDateTaA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX36
@@ -805,10 +805,10 @@ namespace Bravara
             this.TDateAsA.Location = new System.Drawing.Point(574, 48);
             this.TDateAsA.MaxLength = 10;
             this.TDateAsA.Name = "TDateAsA";
-            this.TDateAsA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDateAsA.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDateAsA.Size = new System.Drawing.Size(105, 20);
             this.TDateAsA.TabIndex = 275;
-            this.TDateAsA.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateAsA.TypeAll = fensaro.TypeAll.Date;
             this.TDateAsA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX35
@@ -831,10 +831,10 @@ namespace Bravara
             this.TMabAt.Location = new System.Drawing.Point(287, 74);
             this.TMabAt.MaxLength = 10;
             this.TMabAt.Name = "TMabAt";
-            this.TMabAt.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabAt.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabAt.Size = new System.Drawing.Size(103, 20);
             this.TMabAt.TabIndex = 278;
-            this.TMabAt.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TMabAt.TypeAll = fensaro.TypeAll.Money;
             this.TMabAt.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX34
@@ -857,10 +857,10 @@ namespace Bravara
             this.TMasahatTaA.Location = new System.Drawing.Point(574, 74);
             this.TMasahatTaA.MaxLength = 9;
             this.TMasahatTaA.Name = "TMasahatTaA";
-            this.TMasahatTaA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMasahatTaA.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMasahatTaA.Size = new System.Drawing.Size(105, 20);
             this.TMasahatTaA.TabIndex = 277;
-            this.TMasahatTaA.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TMasahatTaA.TypeAll = fensaro.TypeAll.Text;
             this.TMasahatTaA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasahatTaA.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatTaA_KeyPress);
             // 
@@ -924,10 +924,10 @@ namespace Bravara
             this.TIdDPA.Location = new System.Drawing.Point(973, 4);
             this.TIdDPA.MaxLength = 10;
             this.TIdDPA.Name = "TIdDPA";
-            this.TIdDPA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TIdDPA.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TIdDPA.Size = new System.Drawing.Size(48, 20);
             this.TIdDPA.TabIndex = 271;
-            this.TIdDPA.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TIdDPA.TypeAll = fensaro.TypeAll.number;
             this.TIdDPA.Visible = false;
             this.TIdDPA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdDPA.TextChanged += new System.EventHandler(this.TIdDPA_TextChanged);

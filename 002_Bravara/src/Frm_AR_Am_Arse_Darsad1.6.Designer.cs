@@ -1,4 +1,4 @@
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using Janus.Windows.GridEX;
 using System;
@@ -159,10 +159,10 @@ namespace Bravara
             this.TSharh14.Location = new System.Drawing.Point(200, 86);
             this.TSharh14.MaxLength = 150;
             this.TSharh14.Name = "TSharh14";
-            this.TSharh14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.TSharh14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.TSharh14.Size = new System.Drawing.Size(569, 20);
             this.TSharh14.TabIndex = 364;
-            this.TSharh14.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.TSharh14.TypeAll = fensaro.TypeAll.Any;
             this.TSharh14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TSharh14.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh14_KeyDown);
             // Tzarib14
@@ -173,10 +173,10 @@ namespace Bravara
             this.Tzarib14.Location = new System.Drawing.Point(201, 57);
             this.Tzarib14.MaxLength = 6;
             this.Tzarib14.Name = "Tzarib14";
-            this.Tzarib14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.Tzarib14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.Tzarib14.Size = new System.Drawing.Size(78, 20);
             this.Tzarib14.TabIndex = 363;
-            this.Tzarib14.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.Tzarib14.TypeAll = fensaro.TypeAll.Any;
             this.Tzarib14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.Tzarib14.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.Tzarib14_KeyPress);
             // TDateTa14
@@ -188,10 +188,10 @@ namespace Bravara
             this.TDateTa14.Location = new System.Drawing.Point(200, 31);
             this.TDateTa14.MaxLength = 10;
             this.TDateTa14.Name = "TDateTa14";
-            this.TDateTa14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.TDateTa14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.TDateTa14.Size = new System.Drawing.Size(78, 20);
             this.TDateTa14.TabIndex = 2;
-            this.TDateTa14.TypeAll = FensaroTextbox.TypeAll.Pdate;
+            this.TDateTa14.TypeAll = fensaro.TypeAll.PDate;
             this.TDateTa14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // TMetraShTa14
             this.TMetraShTa14.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -201,10 +201,10 @@ namespace Bravara
             this.TMetraShTa14.Location = new System.Drawing.Point(529, 56);
             this.TMetraShTa14.MaxLength = 6;
             this.TMetraShTa14.Name = "TMetraShTa14";
-            this.TMetraShTa14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.TMetraShTa14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.TMetraShTa14.Size = new System.Drawing.Size(78, 20);
             this.TMetraShTa14.TabIndex = 4;
-            this.TMetraShTa14.TypeAll = FensaroTextbox.TypeAll.NumberC;
+            this.TMetraShTa14.TypeAll = fensaro.TypeAll.NumberC;
             this.TMetraShTa14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX93
             this.labelX93.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -224,10 +224,10 @@ namespace Bravara
             this.TMetraShAs14.Location = new System.Drawing.Point(691, 56);
             this.TMetraShAs14.MaxLength = 6;
             this.TMetraShAs14.Name = "TMetraShAs14";
-            this.TMetraShAs14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.TMetraShAs14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.TMetraShAs14.Size = new System.Drawing.Size(78, 20);
             this.TMetraShAs14.TabIndex = 3;
-            this.TMetraShAs14.TypeAll = FensaroTextbox.TypeAll.NumberC;
+            this.TMetraShAs14.TypeAll = fensaro.TypeAll.NumberC;
             this.TMetraShAs14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX94
             this.labelX94.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -265,10 +265,10 @@ namespace Bravara
             this.TDateAs14.Location = new System.Drawing.Point(691, 30);
             this.TDateAs14.MaxLength = 10;
             this.TDateAs14.Name = "TDateAs14";
-            this.TDateAs14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.TDateAs14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.TDateAs14.Size = new System.Drawing.Size(78, 20);
             this.TDateAs14.TabIndex = 1;
-            this.TDateAs14.TypeAll = FensaroTextbox.TypeAll.Pdate;
+            this.TDateAs14.TypeAll = fensaro.TypeAll.PDate;
             this.TDateAs14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX91
             this.labelX91.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -296,10 +296,10 @@ namespace Bravara
             this.TId14.Location = new System.Drawing.Point(974, 4);
             this.TId14.MaxLength = 10;
             this.TId14.Name = "TId14";
-            this.TId14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.TId14.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.TId14.Size = new System.Drawing.Size(48, 20);
             this.TId14.TabIndex = 271;
-            this.TId14.TypeAll = FensaroTextbox.TypeAll.NumberC;
+            this.TId14.TypeAll = fensaro.TypeAll.NumberC;
             this.TId14.Visible = false;
             this.TId14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TId14.TextChanged += new System.EventHandler(this.TId14_TextChanged);
@@ -386,10 +386,10 @@ namespace Bravara
             this.TabageQ.Location = new System.Drawing.Point(46, 32);
             this.TabageQ.MaxLength = 100;
             this.TabageQ.Name = "TabageQ";
-            this.TabageQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.TabageQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.TabageQ.Size = new System.Drawing.Size(346, 20);
             this.TabageQ.TabIndex = 302;
-            this.TabageQ.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.TabageQ.TypeAll = fensaro.TypeAll.Any;
             this.TabageQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX97
             this.labelX97.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -408,10 +408,10 @@ namespace Bravara
             this.ArzeAzQ.Location = new System.Drawing.Point(785, 84);
             this.ArzeAzQ.MaxLength = 5;
             this.ArzeAzQ.Name = "ArzeAzQ";
-            this.ArzeAzQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.ArzeAzQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.ArzeAzQ.Size = new System.Drawing.Size(109, 20);
             this.ArzeAzQ.TabIndex = 307;
-            this.ArzeAzQ.TypeAll = FensaroTextbox.TypeAll.NumberD;
+            this.ArzeAzQ.TypeAll = fensaro.TypeAll.NumberD;
             this.ArzeAzQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.ArzeAzQ.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ArzeAzQ_KeyPress);
             // ArzeTaQ
@@ -422,10 +422,10 @@ namespace Bravara
             this.ArzeTaQ.Location = new System.Drawing.Point(445, 84);
             this.ArzeTaQ.MaxLength = 5;
             this.ArzeTaQ.Name = "ArzeTaQ";
-            this.ArzeTaQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.ArzeTaQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.ArzeTaQ.Size = new System.Drawing.Size(110, 20);
             this.ArzeTaQ.TabIndex = 308;
-            this.ArzeTaQ.TypeAll = FensaroTextbox.TypeAll.NumberD;
+            this.ArzeTaQ.TypeAll = fensaro.TypeAll.NumberD;
             this.ArzeTaQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.ArzeTaQ.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ArzeTaQ_KeyPress);
             // labelX95
@@ -454,10 +454,10 @@ namespace Bravara
             this.TIdQ.Location = new System.Drawing.Point(974, 4);
             this.TIdQ.MaxLength = 10;
             this.TIdQ.Name = "TIdQ";
-            this.TIdQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.TIdQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.TIdQ.Size = new System.Drawing.Size(48, 20);
             this.TIdQ.TabIndex = 271;
-            this.TIdQ.TypeAll = FensaroTextbox.TypeAll.NumberC;
+            this.TIdQ.TypeAll = fensaro.TypeAll.NumberC;
             this.TIdQ.Visible = false;
             this.TIdQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TIdQ.TextChanged += new System.EventHandler(this.TIdQ_TextChanged);
@@ -469,10 +469,10 @@ namespace Bravara
             this.ZaribQ.Location = new System.Drawing.Point(46, 59);
             this.ZaribQ.MaxLength = 5;
             this.ZaribQ.Name = "ZaribQ";
-            this.ZaribQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.ZaribQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.ZaribQ.Size = new System.Drawing.Size(110, 20);
             this.ZaribQ.TabIndex = 306;
-            this.ZaribQ.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.ZaribQ.TypeAll = fensaro.TypeAll.Any;
             this.ZaribQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.ZaribQ.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.ZaribQ_KeyPress);
             // labelX98
@@ -501,10 +501,10 @@ namespace Bravara
             this.SharhQ.Location = new System.Drawing.Point(46, 108);
             this.SharhQ.MaxLength = 500;
             this.SharhQ.Name = "SharhQ";
-            this.SharhQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.SharhQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.SharhQ.Size = new System.Drawing.Size(848, 20);
             this.SharhQ.TabIndex = 309;
-            this.SharhQ.TypeAll = FensaroTextbox.TypeAll.Any;
+            this.SharhQ.TypeAll = fensaro.TypeAll.Any;
             this.SharhQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // DarsadQ
             this.DarsadQ.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -514,10 +514,10 @@ namespace Bravara
             this.DarsadQ.Location = new System.Drawing.Point(286, 59);
             this.DarsadQ.MaxLength = 6;
             this.DarsadQ.Name = "DarsadQ";
-            this.DarsadQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.DarsadQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.DarsadQ.Size = new System.Drawing.Size(106, 20);
             this.DarsadQ.TabIndex = 305;
-            this.DarsadQ.TypeAll = FensaroTextbox.TypeAll.NumberD;
+            this.DarsadQ.TypeAll = fensaro.TypeAll.NumberD;
             this.DarsadQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.DarsadQ.KeyDown += new System.Windows.Forms.KeyEventHandler(this.DarsadQ_KeyDown);
             this.DarsadQ.Leave += new System.EventHandler(this.DarsadQ_Leave);
@@ -531,10 +531,10 @@ namespace Bravara
             this.DateazQ.Location = new System.Drawing.Point(785, 59);
             this.DateazQ.MaxLength = 10;
             this.DateazQ.Name = "DateazQ";
-            this.DateazQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxNumeric;
+            this.DateazQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxNumeric;
             this.DateazQ.Size = new System.Drawing.Size(110, 20);
             this.DateazQ.TabIndex = 303;
-            this.DateazQ.TypeAll = FensaroTextbox.TypeAll.Pdate;
+            this.DateazQ.TypeAll = fensaro.TypeAll.PDate;
             this.DateazQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX102
             this.labelX102.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -624,10 +624,10 @@ namespace Bravara
             this.DatetaQ.Location = new System.Drawing.Point(445, 59);
             this.DatetaQ.MaxLength = 10;
             this.DatetaQ.Name = "DatetaQ";
-            this.DatetaQ.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBox;
+            this.DatetaQ.NoeEjbariAll = fensaro.NoeEjbariAll.TextBox;
             this.DatetaQ.Size = new System.Drawing.Size(110, 20);
             this.DatetaQ.TabIndex = 304;
-            this.DatetaQ.TypeAll = FensaroTextbox.TypeAll.Pdate;
+            this.DatetaQ.TypeAll = fensaro.TypeAll.PDate;
             this.DatetaQ.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // labelX106
             this.labelX106.Anchor = System.Windows.Forms.AnchorStyles.None;

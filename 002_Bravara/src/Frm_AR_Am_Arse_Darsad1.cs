@@ -49,10 +49,10 @@ namespace Bravara
             this.TDateAsT.Location = new System.Drawing.Point(286, 61);
             this.TDateAsT.MaxLength = 10;
             this.TDateAsT.Name = "TDateAsT";
-            this.TDateAsT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateAsT.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateAsT.Size = new System.Drawing.Size(83, 20);
             this.TDateAsT.TabIndex = 3;
-            this.TDateAsT.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateAsT.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateAsT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // TSharhT
@@ -64,10 +64,10 @@ namespace Bravara
             this.TSharhT.Location = new System.Drawing.Point(121, 88);
             this.TSharhT.MaxLength = 150;
             this.TSharhT.Name = "TSharhT";
-            this.TSharhT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TSharhT.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TSharhT.Size = new System.Drawing.Size(740, 20);
             this.TSharhT.TabIndex = 5;
-            this.TSharhT.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhT.TypeAll = fensaro.TypeAll.Text;
             this.TSharhT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TSharhT.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -91,10 +91,10 @@ namespace Bravara
             this.TIdTab.Location = new System.Drawing.Point(974, 4);
             this.TIdTab.MaxLength = 10;
             this.TIdTab.Name = "TIdTab";
-            this.TIdTab.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TIdTab.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TIdTab.Size = new System.Drawing.Size(48, 20);
             this.TIdTab.TabIndex = 271;
-            this.TIdTab.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TIdTab.TypeAll = fensaro.TypeAll.integer;
             this.TIdTab.Visible = false;
             this.TIdTab.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TIdTab.TextChanged += new System.EventHandler(this.TIdTab_TextChanged);
@@ -229,10 +229,10 @@ namespace Bravara
             this.IdMn.Location = new System.Drawing.Point(103, 34);
             this.IdMn.MaxLength = 150;
             this.IdMn.Name = "IdMn";
-            this.IdMn.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.IdMn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.IdMn.Size = new System.Drawing.Size(631, 20);
             this.IdMn.TabIndex = 318;
-            this.IdMn.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.IdMn.TypeAll = fensaro.TypeAll.Text;
             this.IdMn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // IdM
@@ -244,11 +244,11 @@ namespace Bravara
             this.IdM.Location = new System.Drawing.Point(733, 34);
             this.IdM.MaxLength = 150;
             this.IdM.Name = "IdM";
-            this.IdM.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.IdM.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.IdM.ReadOnly = true;
             this.IdM.Size = new System.Drawing.Size(110, 20);
             this.IdM.TabIndex = 1;
-            this.IdM.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.IdM.TypeAll = fensaro.TypeAll.Text;
             this.IdM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.IdM.WatermarkText = "انتخاب با F1";
             this.IdM.KeyDown += new System.Windows.Forms.KeyEventHandler(this.IdM_KeyDown);
@@ -262,10 +262,10 @@ namespace Bravara
             this.TmabSa.Location = new System.Drawing.Point(733, 61);
             this.TmabSa.MaxLength = 12;
             this.TmabSa.Name = "TmabSa";
-            this.TmabSa.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TmabSa.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TmabSa.Size = new System.Drawing.Size(110, 20);
             this.TmabSa.TabIndex = 2;
-            this.TmabSa.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TmabSa.TypeAll = fensaro.TypeAll.number;
             this.TmabSa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX58
@@ -288,10 +288,10 @@ namespace Bravara
             this.TDateTaM.Location = new System.Drawing.Point(103, 61);
             this.TDateTaM.MaxLength = 10;
             this.TDateTaM.Name = "TDateTaM";
-            this.TDateTaM.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateTaM.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateTaM.Size = new System.Drawing.Size(83, 20);
             this.TDateTaM.TabIndex = 4;
-            this.TDateTaM.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateTaM.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateTaM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX59
@@ -336,10 +336,10 @@ namespace Bravara
             this.TDateAsM.Location = new System.Drawing.Point(268, 61);
             this.TDateAsM.MaxLength = 10;
             this.TDateAsM.Name = "TDateAsM";
-            this.TDateAsM.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateAsM.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateAsM.Size = new System.Drawing.Size(83, 20);
             this.TDateAsM.TabIndex = 3;
-            this.TDateAsM.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateAsM.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateAsM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // TSharhM
@@ -351,10 +351,10 @@ namespace Bravara
             this.TSharhM.Location = new System.Drawing.Point(103, 88);
             this.TSharhM.MaxLength = 150;
             this.TSharhM.Name = "TSharhM";
-            this.TSharhM.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TSharhM.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TSharhM.Size = new System.Drawing.Size(740, 20);
             this.TSharhM.TabIndex = 5;
-            this.TSharhM.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhM.TypeAll = fensaro.TypeAll.Text;
             this.TSharhM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TSharhM.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -378,10 +378,10 @@ namespace Bravara
             this.TIdM.Location = new System.Drawing.Point(973, 4);
             this.TIdM.MaxLength = 10;
             this.TIdM.Name = "TIdM";
-            this.TIdM.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TIdM.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TIdM.Size = new System.Drawing.Size(48, 20);
             this.TIdM.TabIndex = 271;
-            this.TIdM.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TIdM.TypeAll = fensaro.TypeAll.integer;
             this.TIdM.Visible = false;
             this.TIdM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TIdM.TextChanged += new System.EventHandler(this.TIdM_TextChanged);
@@ -463,10 +463,10 @@ namespace Bravara
             this.TDateTaPA.Location = new System.Drawing.Point(192, 35);
             this.TDateTaPA.MaxLength = 10;
             this.TDateTaPA.Name = "TDateTaPA";
-            this.TDateTaPA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Mored;
+            this.TDateTaPA.NoeEjbariAll = fensaro.NoeEjbariAll.Mored;
             this.TDateTaPA.Size = new System.Drawing.Size(110, 20);
             this.TDateTaPA.TabIndex = 2;
-            this.TDateTaPA.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateTaPA.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateTaPA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX27
@@ -501,10 +501,10 @@ namespace Bravara
             this.TDateAsPA.Location = new System.Drawing.Point(647, 35);
             this.TDateAsPA.MaxLength = 10;
             this.TDateAsPA.Name = "TDateAsPA";
-            this.TDateAsPA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Mored;
+            this.TDateAsPA.NoeEjbariAll = fensaro.NoeEjbariAll.Mored;
             this.TDateAsPA.Size = new System.Drawing.Size(110, 20);
             this.TDateAsPA.TabIndex = 1;
-            this.TDateAsPA.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateAsPA.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateAsPA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX23
@@ -527,10 +527,10 @@ namespace Bravara
             this.TZibanaTa.Location = new System.Drawing.Point(397, 61);
             this.TZibanaTa.MaxLength = 9;
             this.TZibanaTa.Name = "TZibanaTa";
-            this.TZibanaTa.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Mored;
+            this.TZibanaTa.NoeEjbariAll = fensaro.NoeEjbariAll.Mored;
             this.TZibanaTa.Size = new System.Drawing.Size(137, 20);
             this.TZibanaTa.TabIndex = 4;
-            this.TZibanaTa.TypeAll = FensaroTextbox.TypeAll.Digit;
+            this.TZibanaTa.TypeAll = fensaro.TypeAll.Digit;
             this.TZibanaTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TZibanaTa.WatermarkText = "متر مربع";
             this.TZibanaTa.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZibanaTa_KeyPress);
@@ -556,10 +556,10 @@ namespace Bravara
             this.TZibanaAs.Location = new System.Drawing.Point(620, 61);
             this.TZibanaAs.MaxLength = 9;
             this.TZibanaAs.Name = "TZibanaAs";
-            this.TZibanaAs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Mored;
+            this.TZibanaAs.NoeEjbariAll = fensaro.NoeEjbariAll.Mored;
             this.TZibanaAs.Size = new System.Drawing.Size(137, 20);
             this.TZibanaAs.TabIndex = 3;
-            this.TZibanaAs.TypeAll = FensaroTextbox.TypeAll.Digit;
+            this.TZibanaAs.TypeAll = fensaro.TypeAll.Digit;
             this.TZibanaAs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TZibanaAs.WatermarkText = "متر مربع";
             this.TZibanaAs.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZibanaAs_KeyPress);
@@ -584,10 +584,10 @@ namespace Bravara
             this.TSharhPA.Location = new System.Drawing.Point(192, 87);
             this.TSharhPA.MaxLength = 150;
             this.TSharhPA.Name = "TSharhPA";
-            this.TSharhPA.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TSharhPA.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TSharhPA.Size = new System.Drawing.Size(565, 20);
             this.TSharhPA.TabIndex = 6;
-            this.TSharhPA.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhPA.TypeAll = fensaro.TypeAll.Text;
             this.TSharhPA.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TSharhPA.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -611,10 +611,10 @@ namespace Bravara
             this.TMabPz.Location = new System.Drawing.Point(217, 61);
             this.TMabPz.MaxLength = 12;
             this.TMabPz.Name = "TMabPz";
-            this.TMabPz.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Mored;
+            this.TMabPz.NoeEjbariAll = fensaro.NoeEjbariAll.Mored;
             this.TMabPz.Size = new System.Drawing.Size(85, 20);
             this.TMabPz.TabIndex = 5;
-            this.TMabPz.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TMabPz.TypeAll = fensaro.TypeAll.number;
             this.TMabPz.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX29
@@ -637,10 +637,10 @@ namespace Bravara
             this.TIdZP.Location = new System.Drawing.Point(974, 4);
             this.TIdZP.MaxLength = 10;
             this.TIdZP.Name = "TIdZP";
-            this.TIdZP.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TIdZP.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TIdZP.Size = new System.Drawing.Size(48, 20);
             this.TIdZP.TabIndex = 271;
-            this.TIdZP.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TIdZP.TypeAll = fensaro.TypeAll.integer;
             this.TIdZP.Visible = false;
             this.TIdZP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             this.TIdZP.TextChanged += new System.EventHandler(this.TIdZP_TextChanged);
@@ -736,10 +736,10 @@ namespace Bravara
             this.TmabJVn.Location = new System.Drawing.Point(733, 61);
             this.TmabJVn.MaxLength = 12;
             this.TmabJVn.Name = "TmabJVn";
-            this.TmabJVn.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TmabJVn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TmabJVn.Size = new System.Drawing.Size(110, 20);
             this.TmabJVn.TabIndex = 2;
-            this.TmabJVn.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TmabJVn.TypeAll = fensaro.TypeAll.number;
             this.TmabJVn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX54
@@ -762,10 +762,10 @@ namespace Bravara
             this.TDateTaVn.Location = new System.Drawing.Point(103, 61);
             this.TDateTaVn.MaxLength = 10;
             this.TDateTaVn.Name = "TDateTaVn";
-            this.TDateTaVn.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateTaVn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateTaVn.Size = new System.Drawing.Size(83, 20);
             this.TDateTaVn.TabIndex = 4;
-            this.TDateTaVn.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateTaVn.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateTaVn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // labelX55
@@ -843,10 +843,10 @@ namespace Bravara
             this.TDateAsVn.Location = new System.Drawing.Point(268, 61);
             this.TDateAsVn.MaxLength = 10;
             this.TDateAsVn.Name = "TDateAsVn";
-            this.TDateAsVn.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateAsVn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateAsVn.Size = new System.Drawing.Size(83, 20);
             this.TDateAsVn.TabIndex = 3;
-            this.TDateAsVn.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDateAsVn.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDateAsVn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocus;
             // 
             // TSharhVn
@@ -858,7 +858,7 @@ namespace Bravara
             this.TSharhVn.Location = new System.Drawing.Point(103, 88);
             this.TSharhVn.MaxLength = 150;
             this.TSharhVn.Name = "TSharhVn";
-            this.TSharhVn.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TSharhVn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TSharhVn.Size = new System.Drawing.Size(740, 20);
             this.TSharhVn.TabIndex = 315;
         }

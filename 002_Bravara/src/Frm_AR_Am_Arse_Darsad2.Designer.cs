@@ -8,7 +8,7 @@ namespace Bravara {
 	using System.Linq;
 	using System.Windows.Forms;
 	using System.Text;
-	using FensaroTextbox;
+	using fensaro;
 	using DevComponents;
 	using DevComponents.DotNetBar;
 	using Janus.Windows.GridEX.EditControls;
@@ -35,13 +35,13 @@ namespace Bravara {
 		private TabControlPanel tabControlPanel5;
 		private DevComponents.DotNetBar.TabControl tabControl4;
 		private TabControlPanel tabControlPanel6;
-		internal FensaroTextbox.TextboxX_fensaroAll TTaMetrajh;
+		internal fensaro.TextboxX_fensaroAll TTaMetrajh;
 		internal LabelX labelX8;
-		internal FensaroTextbox.TextboxX_fensaroAll TAzMetrajh;
+		internal fensaro.TextboxX_fensaroAll TAzMetrajh;
 		internal LabelX labelX7;
-		internal FensaroTextbox.TextboxX_fensaroAll TSharhlist;
+		internal fensaro.TextboxX_fensaroAll TSharhlist;
 		internal LabelX labelX4;
-		internal FensaroTextbox.TextboxX_fensaroAll TDarsad;
+		internal fensaro.TextboxX_fensaroAll TDarsad;
 		internal LabelX labelX6;
 		private TabItem tabItem6;
 		internal Janus.Windows.GridEX.GridEX DgDaftarche;
@@ -50,13 +50,13 @@ namespace Bravara {
 		internal Janus.Windows.GridEX.GridEX Dg;
 		private DevComponents.DotNetBar.TabControl tabControl2;
 		private TabControlPanel tabControlPanel3;
-		internal FensaroTextbox.TextboxX_fensaroAll TName;
-		internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+		internal fensaro.TextboxX_fensaroAll TName;
+		internal fensaro.TextboxX_fensaroAll TSharh;
 		internal LabelX labelX15;
 		internal LabelX labelX9;
 		private TabItem tabItem3;
-		internal FensaroTextbox.TextboxX_fensaroAll TId;
-		internal FensaroTextbox.TextboxX_fensaroAll TIdD;
+		internal fensaro.TextboxX_fensaroAll TId;
+		internal fensaro.TextboxX_fensaroAll TIdD;
 		private System.Windows.Forms.ToolStripLabel TitleLabel;
 		private System.Windows.Forms.ToolStripButton ExportExcelButton;
 		internal LabelX labelX1;
@@ -81,9 +81,9 @@ namespace Bravara {
 		internal ComboItem comboItem9;
 		internal ComboItem comboItem10;
 		internal ComboItem comboItem11;
-		internal FensaroTextbox.TextboxX_fensaroAll textboxX_fensaroAll1;
+		internal fensaro.TextboxX_fensaroAll textboxX_fensaroAll1;
 		internal LabelX labelX10;
-		internal FensaroTextbox.TextboxX_fensaroAll textboxX_fensaroAll2;
+		internal fensaro.TextboxX_fensaroAll textboxX_fensaroAll2;
 		internal LabelX labelX11;
 		private ComboItem comboItem12;
 		private ComboItem comboItem13;
@@ -125,7 +125,7 @@ namespace Bravara {
 			Janus.Windows.GridEX.GridEXLayout DgDaftarche_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
 			this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
 			this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-			this.TDeh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TDeh = new fensaro.TextboxX_fensaroAll();
 			this.LDeh = new DevComponents.DotNetBar.LabelX();
 			this.ChSal = new DevComponents.DotNetBar.Controls.CheckBoxX();
 			this.tab1 = new DevComponents.DotNetBar.TabControl();
@@ -134,18 +134,18 @@ namespace Bravara {
 			this.tabControl2 = new DevComponents.DotNetBar.TabControl();
 			this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
 			this.labelX16 = new DevComponents.DotNetBar.LabelX();
-			this.TZaArzMabar2 = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TZaArzMabar2 = new fensaro.TextboxX_fensaroAll();
 			this.labelX17 = new DevComponents.DotNetBar.LabelX();
-			this.TTaArzMabar2 = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TTaArzMabar2 = new fensaro.TextboxX_fensaroAll();
 			this.labelX18 = new DevComponents.DotNetBar.LabelX();
-			this.TAsArzMabar2 = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TAsArzMabar2 = new fensaro.TextboxX_fensaroAll();
 			this.labelX19 = new DevComponents.DotNetBar.LabelX();
 			this.labelX14 = new DevComponents.DotNetBar.LabelX();
-			this.TZaArzMabar = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TZaArzMabar = new fensaro.TextboxX_fensaroAll();
 			this.labelX49 = new DevComponents.DotNetBar.LabelX();
-			this.TTaArzMabar = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TTaArzMabar = new fensaro.TextboxX_fensaroAll();
 			this.labelX42 = new DevComponents.DotNetBar.LabelX();
-			this.TAsArzMabar = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TAsArzMabar = new fensaro.TextboxX_fensaroAll();
 			this.labelX46 = new DevComponents.DotNetBar.LabelX();
 			this.labelX13 = new DevComponents.DotNetBar.LabelX();
 			this.labelX12 = new DevComponents.DotNetBar.LabelX();
@@ -155,9 +155,9 @@ namespace Bravara {
 			this.comboItem9 = new DevComponents.Editors.ComboItem();
 			this.comboItem10 = new DevComponents.Editors.ComboItem();
 			this.comboItem11 = new DevComponents.Editors.ComboItem();
-			this.textboxX_fensaroAll1 = new FensaroTextbox.TextboxX_fensaroAll();
+			this.textboxX_fensaroAll1 = new fensaro.TextboxX_fensaroAll();
 			this.labelX10 = new DevComponents.DotNetBar.LabelX();
-			this.textboxX_fensaroAll2 = new FensaroTextbox.TextboxX_fensaroAll();
+			this.textboxX_fensaroAll2 = new fensaro.TextboxX_fensaroAll();
 			this.labelX11 = new DevComponents.DotNetBar.LabelX();
 			this.labelX3 = new DevComponents.DotNetBar.LabelX();
 			this.Co1 = new DevComponents.DotNetBar.Controls.ComboBoxEx();
@@ -165,9 +165,9 @@ namespace Bravara {
 			this.comboItem12 = new DevComponents.Editors.ComboItem();
 			this.comboItem13 = new DevComponents.Editors.ComboItem();
 			this.labelX1 = new DevComponents.DotNetBar.LabelX();
-			this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-			this.TName = new FensaroTextbox.TextboxX_fensaroAll();
-			this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TId = new fensaro.TextboxX_fensaroAll();
+			this.TName = new fensaro.TextboxX_fensaroAll();
+			this.TSharh = new fensaro.TextboxX_fensaroAll();
 			this.labelX15 = new DevComponents.DotNetBar.LabelX();
 			this.labelX9 = new DevComponents.DotNetBar.LabelX();
 			this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -183,15 +183,15 @@ namespace Bravara {
 			this.comboItem4 = new DevComponents.Editors.ComboItem();
 			this.comboItem6 = new DevComponents.Editors.ComboItem();
 			this.comboItem7 = new DevComponents.Editors.ComboItem();
-			this.TIdD = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TIdD = new fensaro.TextboxX_fensaroAll();
 			this.labelX2 = new DevComponents.DotNetBar.LabelX();
-			this.TTaMetrajh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TTaMetrajh = new fensaro.TextboxX_fensaroAll();
 			this.labelX8 = new DevComponents.DotNetBar.LabelX();
-			this.TAzMetrajh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TAzMetrajh = new fensaro.TextboxX_fensaroAll();
 			this.labelX7 = new DevComponents.DotNetBar.LabelX();
-			this.TSharhlist = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TSharhlist = new fensaro.TextboxX_fensaroAll();
 			this.labelX4 = new DevComponents.DotNetBar.LabelX();
-			this.TDarsad = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TDarsad = new fensaro.TextboxX_fensaroAll();
 			this.labelX6 = new DevComponents.DotNetBar.LabelX();
 			this.tabItem6 = new DevComponents.DotNetBar.TabItem(this.components);
 			this.tabControlPanel2 = new DevComponents.DotNetBar.TabControlPanel();
@@ -276,12 +276,12 @@ namespace Bravara {
 			this.TDeh.Location = new System.Drawing.Point(564, 0);
 			this.TDeh.MaxLength = 200;
 			this.TDeh.Name = "TDeh";
-			this.TDeh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TDeh.ReadOnly = true;
 			this.TDeh.ShortcutsEnabled = false;
 			this.TDeh.Size = new System.Drawing.Size(417, 20);
 			this.TDeh.TabIndex = 259;
-			this.TDeh.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TDeh.TypeAll = fensaro.TypeAll.Nothing;
 			this.TDeh.WatermarkText = "انتخاب با F1";
 			this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
 			// 
@@ -454,10 +454,10 @@ namespace Bravara {
 			this.TZaArzMabar2.Location = new System.Drawing.Point(163, 67);
 			this.TZaArzMabar2.MaxLength = 5;
 			this.TZaArzMabar2.Name = "TZaArzMabar2";
-			this.TZaArzMabar2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TZaArzMabar2.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TZaArzMabar2.Size = new System.Drawing.Size(49, 20);
 			this.TZaArzMabar2.TabIndex = 119;
-			this.TZaArzMabar2.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TZaArzMabar2.TypeAll = fensaro.TypeAll.Nothing;
 			this.TZaArzMabar2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TZaArzMabar2.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZaArzMabar2_KeyPress);
 			// 
@@ -481,10 +481,10 @@ namespace Bravara {
 			this.TTaArzMabar2.Location = new System.Drawing.Point(422, 67);
 			this.TTaArzMabar2.MaxLength = 3;
 			this.TTaArzMabar2.Name = "TTaArzMabar2";
-			this.TTaArzMabar2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TTaArzMabar2.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TTaArzMabar2.Size = new System.Drawing.Size(178, 20);
 			this.TTaArzMabar2.TabIndex = 118;
-			this.TTaArzMabar2.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TTaArzMabar2.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TTaArzMabar2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX18
@@ -507,10 +507,10 @@ namespace Bravara {
 			this.TAsArzMabar2.Location = new System.Drawing.Point(682, 67);
 			this.TAsArzMabar2.MaxLength = 3;
 			this.TAsArzMabar2.Name = "TAsArzMabar2";
-			this.TAsArzMabar2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TAsArzMabar2.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TAsArzMabar2.Size = new System.Drawing.Size(137, 20);
 			this.TAsArzMabar2.TabIndex = 117;
-			this.TAsArzMabar2.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TAsArzMabar2.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TAsArzMabar2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX19
@@ -544,10 +544,10 @@ namespace Bravara {
 			this.TZaArzMabar.Location = new System.Drawing.Point(163, 41);
 			this.TZaArzMabar.MaxLength = 5;
 			this.TZaArzMabar.Name = "TZaArzMabar";
-			this.TZaArzMabar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TZaArzMabar.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TZaArzMabar.Size = new System.Drawing.Size(49, 20);
 			this.TZaArzMabar.TabIndex = 116;
-			this.TZaArzMabar.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TZaArzMabar.TypeAll = fensaro.TypeAll.Nothing;
 			this.TZaArzMabar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TZaArzMabar.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZaArzMabar_KeyPress);
 			// 
@@ -571,10 +571,10 @@ namespace Bravara {
 			this.TTaArzMabar.Location = new System.Drawing.Point(422, 41);
 			this.TTaArzMabar.MaxLength = 3;
 			this.TTaArzMabar.Name = "TTaArzMabar";
-			this.TTaArzMabar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TTaArzMabar.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TTaArzMabar.Size = new System.Drawing.Size(178, 20);
 			this.TTaArzMabar.TabIndex = 115;
-			this.TTaArzMabar.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TTaArzMabar.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TTaArzMabar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX42
@@ -597,10 +597,10 @@ namespace Bravara {
 			this.TAsArzMabar.Location = new System.Drawing.Point(682, 41);
 			this.TAsArzMabar.MaxLength = 3;
 			this.TAsArzMabar.Name = "TAsArzMabar";
-			this.TAsArzMabar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TAsArzMabar.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TAsArzMabar.Size = new System.Drawing.Size(137, 20);
 			this.TAsArzMabar.TabIndex = 114;
-			this.TAsArzMabar.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TAsArzMabar.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TAsArzMabar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX46
@@ -698,10 +698,10 @@ namespace Bravara {
 			this.textboxX_fensaroAll1.Location = new System.Drawing.Point(163, 93);
 			this.textboxX_fensaroAll1.MaxLength = 9;
 			this.textboxX_fensaroAll1.Name = "textboxX_fensaroAll1";
-			this.textboxX_fensaroAll1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.textboxX_fensaroAll1.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.textboxX_fensaroAll1.Size = new System.Drawing.Size(182, 20);
 			this.textboxX_fensaroAll1.TabIndex = 121;
-			this.textboxX_fensaroAll1.TypeAll = FensaroTextbox.TypeAll.DateAdad;
+			this.textboxX_fensaroAll1.TypeAll = fensaro.TypeAll.DateAdad;
 			this.textboxX_fensaroAll1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX10
@@ -725,10 +725,10 @@ namespace Bravara {
 			this.textboxX_fensaroAll2.Location = new System.Drawing.Point(682, 93);
 			this.textboxX_fensaroAll2.MaxLength = 9;
 			this.textboxX_fensaroAll2.Name = "textboxX_fensaroAll2";
-			this.textboxX_fensaroAll2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.textboxX_fensaroAll2.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.textboxX_fensaroAll2.Size = new System.Drawing.Size(137, 20);
 			this.textboxX_fensaroAll2.TabIndex = 120;
-			this.textboxX_fensaroAll2.TypeAll = FensaroTextbox.TypeAll.DateAdad;
+			this.textboxX_fensaroAll2.TypeAll = fensaro.TypeAll.DateAdad;
 			this.textboxX_fensaroAll2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// labelX11
@@ -812,10 +812,10 @@ namespace Bravara {
 			this.TId.Location = new System.Drawing.Point(917, 54);
 			this.TId.MaxLength = 9;
 			this.TId.Name = "TId";
-			this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TId.Size = new System.Drawing.Size(65, 20);
 			this.TId.TabIndex = 1;
-			this.TId.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TId.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TId.Visible = false;
 			this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -829,10 +829,10 @@ namespace Bravara {
 			this.TName.Location = new System.Drawing.Point(163, 15);
 			this.TName.MaxLength = 15;
 			this.TName.Name = "TName";
-			this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TName.Size = new System.Drawing.Size(182, 20);
 			this.TName.TabIndex = 113;
-			this.TName.TypeAll = FensaroTextbox.TypeAll.Adad;
+			this.TName.TypeAll = fensaro.TypeAll.Adad;
 			this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TName.TextChanged += new System.EventHandler(this.TName_TextChanged);
 			// 
@@ -845,10 +845,10 @@ namespace Bravara {
 			this.TSharh.Location = new System.Drawing.Point(163, 119);
 			this.TSharh.MaxLength = 200;
 			this.TSharh.Name = "TSharh";
-			this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TSharh.Size = new System.Drawing.Size(656, 20);
 			this.TSharh.TabIndex = 123;
-			this.TSharh.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TSharh.TypeAll = fensaro.TypeAll.Nothing;
 			this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
 			// 
@@ -1049,10 +1049,10 @@ namespace Bravara {
 			this.TIdD.Location = new System.Drawing.Point(934, 43);
 			this.TIdD.MaxLength = 10;
 			this.TIdD.Name = "TIdD";
-			this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TIdD.Size = new System.Drawing.Size(48, 20);
 			this.TIdD.TabIndex = 230;
-			this.TIdD.TypeAll = FensaroTextbox.TypeAll.NikAdadi;
+			this.TIdD.TypeAll = fensaro.TypeAll.NikAdadi;
 			this.TIdD.Visible = false;
 			this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -1078,10 +1078,10 @@ namespace Bravara {
 			this.TTaMetrajh.Location = new System.Drawing.Point(164, 54);
 			this.TTaMetrajh.MaxLength = 9;
 			this.TTaMetrajh.Name = "TTaMetrajh";
-			this.TTaMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TTaMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TTaMetrajh.Size = new System.Drawing.Size(137, 20);
 			this.TTaMetrajh.TabIndex = 14;
-			this.TTaMetrajh.TypeAll = FensaroTextbox.TypeAll.DateAdad;
+			this.TTaMetrajh.TypeAll = fensaro.TypeAll.DateAdad;
 			this.TTaMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TTaMetrajh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TTaMetrajh_KeyDown);
 			this.TTaMetrajh.TextChanged += new System.EventHandler(this.TTaMetrajh_TextChanged);
@@ -1107,10 +1107,10 @@ namespace Bravara {
 			this.TAzMetrajh.Location = new System.Drawing.Point(661, 53);
 			this.TAzMetrajh.MaxLength = 9;
 			this.TAzMetrajh.Name = "TAzMetrajh";
-			this.TAzMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TAzMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TAzMetrajh.Size = new System.Drawing.Size(137, 20);
 			this.TAzMetrajh.TabIndex = 13;
-			this.TAzMetrajh.TypeAll = FensaroTextbox.TypeAll.DateAdad;
+			this.TAzMetrajh.TypeAll = fensaro.TypeAll.DateAdad;
 			this.TAzMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TAzMetrajh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TAzMetrajh_KeyDown);
 			// 
@@ -1134,10 +1134,10 @@ namespace Bravara {
 			this.TSharhlist.Location = new System.Drawing.Point(164, 79);
 			this.TSharhlist.MaxLength = 200;
 			this.TSharhlist.Name = "TSharhlist";
-			this.TSharhlist.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TSharhlist.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TSharhlist.Size = new System.Drawing.Size(634, 20);
 			this.TSharhlist.TabIndex = 15;
-			this.TSharhlist.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TSharhlist.TypeAll = fensaro.TypeAll.Nothing;
 			this.TSharhlist.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TSharhlist.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhlist_KeyDown);
 			// 
@@ -1161,11 +1161,11 @@ namespace Bravara {
 			this.TDarsad.Location = new System.Drawing.Point(164, 28);
 			this.TDarsad.MaxLength = 3;
 			this.TDarsad.Name = "TDarsad";
-			this.TDarsad.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TDarsad.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TDarsad.ShortcutsEnabled = false;
 			this.TDarsad.Size = new System.Drawing.Size(76, 20);
 			this.TDarsad.TabIndex = 12;
-			this.TDarsad.TypeAll = FensaroTextbox.TypeAll.Nothing;
+			this.TDarsad.TypeAll = fensaro.TypeAll.Nothing;
 			this.TDarsad.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TDarsad.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDarsad_KeyDown);
 			this.TDarsad.Leave += new System.EventHandler(this.TDarsad_Leave);

@@ -26,9 +26,9 @@ namespace Bravara
             this.tabControl2 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
             this.labelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
             this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -37,15 +37,15 @@ namespace Bravara
             this.DgDaftarche = new Janus.Windows.GridEX.GridEX();
             this.tabControl4 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel6 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TIdD = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdD = new fensaro.TextboxX_fensaroAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TTaMetrajh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TTaMetrajh = new fensaro.TextboxX_fensaroAll();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
-            this.TAzMetrajh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TAzMetrajh = new fensaro.TextboxX_fensaroAll();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.TSharhlist = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharhlist = new fensaro.TextboxX_fensaroAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.TDarsad = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDarsad = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.tabItem6 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem5 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -219,10 +219,10 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(717, 13);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId.Size = new System.Drawing.Size(145, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TId.TypeAll = fensaro.TypeAll.integer;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -235,10 +235,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(110, 12);
             this.TName.MaxLength = 200;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TName.Size = new System.Drawing.Size(538, 20);
             this.TName.TabIndex = 2;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TName.TypeAll = fensaro.TypeAll.Text;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharh
@@ -250,10 +250,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(110, 36);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharh.Size = new System.Drawing.Size(752, 20);
             this.TSharh.TabIndex = 3;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharh.TypeAll = fensaro.TypeAll.Text;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -385,10 +385,10 @@ namespace Bravara
             this.TIdD.Location = new System.Drawing.Point(934, 4);
             this.TIdD.MaxLength = 10;
             this.TIdD.Name = "TIdD";
-            this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TIdD.Size = new System.Drawing.Size(48, 20);
             this.TIdD.TabIndex = 230;
-            this.TIdD.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TIdD.TypeAll = fensaro.TypeAll.integer;
             this.TIdD.Visible = false;
             this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -413,10 +413,10 @@ namespace Bravara
             this.TTaMetrajh.Location = new System.Drawing.Point(407, 1);
             this.TTaMetrajh.MaxLength = 9;
             this.TTaMetrajh.Name = "TTaMetrajh";
-            this.TTaMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TTaMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TTaMetrajh.Size = new System.Drawing.Size(137, 20);
             this.TTaMetrajh.TabIndex = 2;
-            this.TTaMetrajh.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TTaMetrajh.TypeAll = fensaro.TypeAll.integer;
             this.TTaMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TTaMetrajh.WatermarkText = "متر مربع";
             // 
@@ -441,10 +441,10 @@ namespace Bravara
             this.TAzMetrajh.Location = new System.Drawing.Point(640, 1);
             this.TAzMetrajh.MaxLength = 9;
             this.TAzMetrajh.Name = "TAzMetrajh";
-            this.TAzMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TAzMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TAzMetrajh.Size = new System.Drawing.Size(137, 20);
             this.TAzMetrajh.TabIndex = 1;
-            this.TAzMetrajh.TypeAll = FensaroTextbox.TypeAll.Integer;
+            this.TAzMetrajh.TypeAll = fensaro.TypeAll.integer;
             this.TAzMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAzMetrajh.WatermarkText = "متر مربع";
             // 
@@ -468,10 +468,10 @@ namespace Bravara
             this.TSharhlist.Location = new System.Drawing.Point(212, 27);
             this.TSharhlist.MaxLength = 200;
             this.TSharhlist.Name = "TSharhlist";
-            this.TSharhlist.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharhlist.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharhlist.Size = new System.Drawing.Size(565, 20);
             this.TSharhlist.TabIndex = 4;
-            this.TSharhlist.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhlist.TypeAll = fensaro.TypeAll.Text;
             this.TSharhlist.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhlist.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhlist_KeyDown);
             // 
@@ -495,11 +495,11 @@ namespace Bravara
             this.TDarsad.Location = new System.Drawing.Point(229, 1);
             this.TDarsad.MaxLength = 6;
             this.TDarsad.Name = "TDarsad";
-            this.TDarsad.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDarsad.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDarsad.ShortcutsEnabled = false;
             this.TDarsad.Size = new System.Drawing.Size(59, 20);
             this.TDarsad.TabIndex = 3;
-            this.TDarsad.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDarsad.TypeAll = fensaro.TypeAll.Text;
             this.TDarsad.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDarsad.Leave += new System.EventHandler(this.TDarsad_Leave);
             this.TDarsad.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDarsad_KeyPress);
@@ -719,13 +719,13 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel5;
         private DevComponents.DotNetBar.TabControl tabControl4;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel6;
-        internal FensaroTextbox.TextboxX_fensaroAll TTaMetrajh;
+        internal fensaro.TextboxX_fensaroAll TTaMetrajh;
         internal DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll TAzMetrajh;
+        internal fensaro.TextboxX_fensaroAll TAzMetrajh;
         internal DevComponents.DotNetBar.LabelX labelX7;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhlist;
+        internal fensaro.TextboxX_fensaroAll TSharhlist;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal FensaroTextbox.TextboxX_fensaroAll TDarsad;
+        internal fensaro.TextboxX_fensaroAll TDarsad;
         internal DevComponents.DotNetBar.LabelX labelX6;
         private DevComponents.DotNetBar.TabItem tabItem6;
         internal Janus.Windows.GridEX.GridEX DgDaftarche;
@@ -734,13 +734,13 @@ namespace Bravara
         internal Janus.Windows.GridEX.GridEX Dg;
         private DevComponents.DotNetBar.TabControl tabControl2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal DevComponents.DotNetBar.LabelX labelX15;
         internal DevComponents.DotNetBar.LabelX labelX9;
         private DevComponents.DotNetBar.TabItem tabItem3;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdD;
+        internal fensaro.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TIdD;
         private System.Windows.Forms.ToolStripLabel TitleLabel;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         internal DevComponents.DotNetBar.LabelX labelX1;

@@ -3,7 +3,7 @@ using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
 using Fensaro.Classes;
-using FensaroTextbox;
+using fensaro;
 using Janus.Windows.GridEX;
 using Janus.Windows.GridEX.EditControls;
 
@@ -55,10 +55,10 @@ namespace Bravara
             this.TDateTaA3.Location = new System.Drawing.Point(482, 61);
             this.TDateTaA3.MaxLength = 10;
             this.TDateTaA3.Name = "TDateTaA3";
-            this.TDateTaA3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TDateTaA3.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TDateTaA3.Size = new System.Drawing.Size(78, 20);
             this.TDateTaA3.TabIndex = 358;
-            this.TDateTaA3.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TDateTaA3.TypeAll = fensaro.TypeAll.miladi;
             this.TDateTaA3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
           
             this.labelX74.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -89,10 +89,10 @@ namespace Bravara
             this.TDateAsA3.Location = new System.Drawing.Point(688, 61);
             this.TDateAsA3.MaxLength = 10;
             this.TDateAsA3.Name = "TDateAsA3";
-            this.TDateAsA3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TDateAsA3.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TDateAsA3.Size = new System.Drawing.Size(78, 20);
             this.TDateAsA3.TabIndex = 357;
-            this.TDateAsA3.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TDateAsA3.TypeAll = fensaro.TypeAll.miladi;
             this.TDateAsA3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
          
             this.TMabMetr.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -103,10 +103,10 @@ namespace Bravara
             this.TMabMetr.Location = new System.Drawing.Point(201, 61);
             this.TMabMetr.MaxLength = 15;
             this.TMabMetr.Name = "TMabMetr";
-            this.TMabMetr.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TMabMetr.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TMabMetr.Size = new System.Drawing.Size(124, 20);
             this.TMabMetr.TabIndex = 359;
-            this.TMabMetr.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabMetr.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabMetr.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
            
             this.labelX76.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -126,10 +126,10 @@ namespace Bravara
             this.TSharhhafari.Location = new System.Drawing.Point(201, 88);
             this.TSharhhafari.MaxLength = 150;
             this.TSharhhafari.Name = "TSharhhafari";
-            this.TSharhhafari.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TSharhhafari.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TSharhhafari.Size = new System.Drawing.Size(565, 20);
             this.TSharhhafari.TabIndex = 360;
-            this.TSharhhafari.TypeAll = FensaroTextbox.TypeAll.None;
+            this.TSharhhafari.TypeAll = fensaro.TypeAll.None;
             this.TSharhhafari.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhhafari.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
           
@@ -150,10 +150,10 @@ namespace Bravara
             this.TIdHafari.Location = new System.Drawing.Point(974, 4);
             this.TIdHafari.MaxLength = 10;
             this.TIdHafari.Name = "TIdHafari";
-            this.TIdHafari.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TIdHafari.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TIdHafari.Size = new System.Drawing.Size(48, 20);
             this.TIdHafari.TabIndex = 271;
-            this.TIdHafari.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TIdHafari.TypeAll = fensaro.TypeAll.Adadi;
             this.TIdHafari.Visible = false;
             this.TIdHafari.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdHafari.TextChanged += new System.EventHandler(this.TIdHafari_TextChanged);
@@ -268,10 +268,10 @@ namespace Bravara
             this.TDateTa13.Location = new System.Drawing.Point(482, 61);
             this.TDateTa13.MaxLength = 10;
             this.TDateTa13.Name = "TDateTa13";
-            this.TDateTa13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TDateTa13.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TDateTa13.Size = new System.Drawing.Size(78, 20);
             this.TDateTa13.TabIndex = 358;
-            this.TDateTa13.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TDateTa13.TypeAll = fensaro.TypeAll.miladi;
             this.TDateTa13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX86
@@ -306,10 +306,10 @@ namespace Bravara
             this.TDateAs13.Location = new System.Drawing.Point(688, 61);
             this.TDateAs13.MaxLength = 10;
             this.TDateAs13.Name = "TDateAs13";
-            this.TDateAs13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TDateAs13.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TDateAs13.Size = new System.Drawing.Size(78, 20);
             this.TDateAs13.TabIndex = 357;
-            this.TDateAs13.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TDateAs13.TypeAll = fensaro.TypeAll.miladi;
             this.TDateAs13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TZarib13
@@ -322,10 +322,10 @@ namespace Bravara
             this.TZarib13.Location = new System.Drawing.Point(201, 61);
             this.TZarib13.MaxLength = 15;
             this.TZarib13.Name = "TZarib13";
-            this.TZarib13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TZarib13.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TZarib13.Size = new System.Drawing.Size(124, 20);
             this.TZarib13.TabIndex = 359;
-            this.TZarib13.TypeAll = FensaroTextbox.TypeAll.None;
+            this.TZarib13.TypeAll = fensaro.TypeAll.None;
             this.TZarib13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TZarib13.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZarib13_KeyPress);
             // 
@@ -349,10 +349,10 @@ namespace Bravara
             this.TSharh13.Location = new System.Drawing.Point(201, 88);
             this.TSharh13.MaxLength = 150;
             this.TSharh13.Name = "TSharh13";
-            this.TSharh13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TSharh13.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TSharh13.Size = new System.Drawing.Size(565, 20);
             this.TSharh13.TabIndex = 360;
-            this.TSharh13.TypeAll = FensaroTextbox.TypeAll.None;
+            this.TSharh13.TypeAll = fensaro.TypeAll.None;
             this.TSharh13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh13.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh13_KeyDown);
             // 
@@ -376,10 +376,10 @@ namespace Bravara
             this.TId13.Location = new System.Drawing.Point(974, 4);
             this.TId13.MaxLength = 10;
             this.TId13.Name = "TId13";
-            this.TId13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TId13.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TId13.Size = new System.Drawing.Size(48, 20);
             this.TId13.TabIndex = 271;
-            this.TId13.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TId13.TypeAll = fensaro.TypeAll.Adadi;
             this.TId13.Visible = false;
             this.TId13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId13.TextChanged += new System.EventHandler(this.TId13_TextChanged);
@@ -633,10 +633,10 @@ namespace Bravara
             this.TIdD.Location = new System.Drawing.Point(934, 43);
             this.TIdD.MaxLength = 10;
             this.TIdD.Name = "TIdD";
-            this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TIdD.Size = new System.Drawing.Size(48, 20);
             this.TIdD.TabIndex = 230;
-            this.TIdD.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TIdD.TypeAll = fensaro.TypeAll.Adadi;
             this.TIdD.Visible = false;
             this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -661,10 +661,10 @@ namespace Bravara
             this.TTaMetrajh.Location = new System.Drawing.Point(136, 54);
             this.TTaMetrajh.MaxLength = 9;
             this.TTaMetrajh.Name = "TTaMetrajh";
-            this.TTaMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TTaMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TTaMetrajh.Size = new System.Drawing.Size(137, 20);
             this.TTaMetrajh.TabIndex = 14;
-            this.TTaMetrajh.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TTaMetrajh.TypeAll = fensaro.TypeAll.miladi;
             this.TTaMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TTaMetrajh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TTaMetrajh_KeyDown);
             this.TTaMetrajh.TextChanged += new System.EventHandler(this.TTaMetrajh_TextChanged);
@@ -690,10 +690,10 @@ namespace Bravara
             this.TAzMetrajh.Location = new System.Drawing.Point(727, 53);
             this.TAzMetrajh.MaxLength = 9;
             this.TAzMetrajh.Name = "TAzMetrajh";
-            this.TAzMetrajh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TAzMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TAzMetrajh.Size = new System.Drawing.Size(137, 20);
             this.TAzMetrajh.TabIndex = 13;
-            this.TAzMetrajh.TypeAll = FensaroTextbox.TypeAll.Miladi;
+            this.TAzMetrajh.TypeAll = fensaro.TypeAll.miladi;
             this.TAzMetrajh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAzMetrajh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TAzMetrajh_KeyDown);
             // 
@@ -717,10 +717,10 @@ namespace Bravara
             this.TSharhlist.Location = new System.Drawing.Point(136, 79);
             this.TSharhlist.MaxLength = 200;
             this.TSharhlist.Name = "TSharhlist";
-            this.TSharhlist.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.AlphaNumeric;
+            this.TSharhlist.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TSharhlist.Size = new System.Drawing.Size(728, 20);
             this.TSharhlist.TabIndex = 15;
-            this.TSharhlist.TypeAll = FensaroTextbox.TypeAll.None;
+            this.TSharhlist.TypeAll = fensaro.TypeAll.None;
             this.TSharhlist.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhlist.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhlist_KeyDown);
             // 
@@ -744,11 +744,11 @@ namespace Bravara
             this.TDarsad.Location = new System.Drawing.Point(153, 28);
             this.TDarsad.MaxLength = 3;
             this.TDarsad.Name = "TDarsad";
-            this.TDarsad.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NumbericEn;
+            this.TDarsad.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TDarsad.ShortcutsEnabled = false;
             this.TDarsad.Size = new System.Drawing.Size(120, 20);
             this.TDarsad.TabIndex = 12;
-            this.TDarsad.TypeAll = FensaroTextbox.TypeAll.None;
+            this.TDarsad.TypeAll = fensaro.TypeAll.None;
             this.TDarsad.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDarsad.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDarsad_KeyDown);
             this.TDarsad.Leave += new System.EventHandler(this.TDarsad_Leave);

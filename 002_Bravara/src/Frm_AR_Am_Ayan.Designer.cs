@@ -34,14 +34,14 @@ namespace Bravara
             this.DgDaftarche = new Janus.Windows.GridEX.GridEX();
             this.tabControl3 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel4 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TIdD = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdD = new fensaro.TextboxX_fensaroAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.TSharhD = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharhD = new fensaro.TextboxX_fensaroAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TMablagh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TMablagh = new fensaro.TextboxX_fensaroAll();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
-            this.TNameSakhteman = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TIdSakhteman = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TNameSakhteman = new fensaro.TextboxX_fensaroAll();
+            this.TIdSakhteman = new fensaro.TextboxX_fensaroAll();
             this.labelX16 = new DevComponents.DotNetBar.LabelX();
             this.tabItem4 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -49,15 +49,15 @@ namespace Bravara
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.tabControl2 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TDateEtebar = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
+            this.TDateEtebar = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
-            this.TdateEjra = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TdateEjra = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TDateSodur = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDateSodur = new fensaro.TextboxX_fensaroAll();
             this.labelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -65,7 +65,7 @@ namespace Bravara
             this.tabControlPanel5 = new DevComponents.DotNetBar.TabControlPanel();
             this.tabControl1 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel6 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TIdS = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdS = new fensaro.TextboxX_fensaroAll();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
             this.comboBoxEx3 = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.comboItem12 = new DevComponents.Editors.ComboItem();
@@ -74,12 +74,12 @@ namespace Bravara
             this.comboItem25 = new DevComponents.Editors.ComboItem();
             this.labelX12 = new DevComponents.DotNetBar.LabelX();
             this.labelX11 = new DevComponents.DotNetBar.LabelX();
-            this.TIdSakhteman1 = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TNameSakhteman1 = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TMablagh1 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdSakhteman1 = new fensaro.TextboxX_fensaroAll();
+            this.TNameSakhteman1 = new fensaro.TextboxX_fensaroAll();
+            this.TMablagh1 = new fensaro.TextboxX_fensaroAll();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
             this.labelX13 = new DevComponents.DotNetBar.LabelX();
-            this.TSharhD1 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharhD1 = new fensaro.TextboxX_fensaroAll();
             this.tabItem6 = new DevComponents.DotNetBar.TabItem(this.components);
             this.DgArshS = new Janus.Windows.GridEX.GridEX();
             this.tabItem5 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -261,10 +261,10 @@ namespace Bravara
             this.TIdD.Location = new System.Drawing.Point(955, 21);
             this.TIdD.MaxLength = 10;
             this.TIdD.Name = "TIdD";
-            this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TIdD.Size = new System.Drawing.Size(28, 20);
             this.TIdD.TabIndex = 231;
-            this.TIdD.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TIdD.TypeAll = fensaro.TypeAll.Adadi;
             this.TIdD.Visible = false;
             this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -292,10 +292,10 @@ namespace Bravara
             this.TSharhD.Location = new System.Drawing.Point(189, 46);
             this.TSharhD.MaxLength = 200;
             this.TSharhD.Name = "TSharhD";
-            this.TSharhD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TSharhD.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TSharhD.Size = new System.Drawing.Size(573, 20);
             this.TSharhD.TabIndex = 3;
-            this.TSharhD.TypeAll = FensaroTextbox.TypeAll.Matn;
+            this.TSharhD.TypeAll = fensaro.TypeAll.Matn;
             this.TSharhD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TSharhD.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhD_KeyDown);
             // 
@@ -322,10 +322,10 @@ namespace Bravara
             this.TMablagh.Location = new System.Drawing.Point(622, 23);
             this.TMablagh.MaxLength = 15;
             this.TMablagh.Name = "TMablagh";
-            this.TMablagh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TMablagh.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMablagh.Size = new System.Drawing.Size(140, 20);
             this.TMablagh.TabIndex = 2;
-            this.TMablagh.TypeAll = FensaroTextbox.TypeAll.Pool;
+            this.TMablagh.TypeAll = fensaro.TypeAll.Pool;
             this.TMablagh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMablagh.WatermarkText = "به ریال";
             this.TMablagh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TMablagh_KeyDown);
@@ -354,10 +354,10 @@ namespace Bravara
             this.TNameSakhteman.Location = new System.Drawing.Point(190, -2);
             this.TNameSakhteman.MaxLength = 200;
             this.TNameSakhteman.Name = "TNameSakhteman";
-            this.TNameSakhteman.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNameSakhteman.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNameSakhteman.Size = new System.Drawing.Size(470, 20);
             this.TNameSakhteman.TabIndex = 222;
-            this.TNameSakhteman.TypeAll = FensaroTextbox.TypeAll.Matn;
+            this.TNameSakhteman.TypeAll = fensaro.TypeAll.Matn;
             this.TNameSakhteman.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TIdSakhteman
@@ -372,10 +372,10 @@ namespace Bravara
             this.TIdSakhteman.Location = new System.Drawing.Point(659, -2);
             this.TIdSakhteman.MaxLength = 9;
             this.TIdSakhteman.Name = "TIdSakhteman";
-            this.TIdSakhteman.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TIdSakhteman.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TIdSakhteman.Size = new System.Drawing.Size(103, 20);
             this.TIdSakhteman.TabIndex = 1;
-            this.TIdSakhteman.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TIdSakhteman.TypeAll = fensaro.TypeAll.Adadi;
             this.TIdSakhteman.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TIdSakhteman.WatermarkText = "انتخاب با F1";
             this.TIdSakhteman.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TIdSakhteman_KeyDown);
@@ -512,10 +512,10 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(979, 19);
             this.TId.MaxLength = 10;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TId.Size = new System.Drawing.Size(28, 20);
             this.TId.TabIndex = 229;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TId.TypeAll = fensaro.TypeAll.Adadi;
             this.TId.Visible = false;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -532,10 +532,10 @@ namespace Bravara
             this.TDateEtebar.Location = new System.Drawing.Point(106, 46);
             this.TDateEtebar.MaxLength = 10;
             this.TDateEtebar.Name = "TDateEtebar";
-            this.TDateEtebar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TDateEtebar.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TDateEtebar.Size = new System.Drawing.Size(94, 20);
             this.TDateEtebar.TabIndex = 4;
-            this.TDateEtebar.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDateEtebar.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDateEtebar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX6
@@ -561,10 +561,10 @@ namespace Bravara
             this.TdateEjra.Location = new System.Drawing.Point(404, 46);
             this.TdateEjra.MaxLength = 10;
             this.TdateEjra.Name = "TdateEjra";
-            this.TdateEjra.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TdateEjra.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TdateEjra.Size = new System.Drawing.Size(94, 20);
             this.TdateEjra.TabIndex = 3;
-            this.TdateEjra.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TdateEjra.TypeAll = fensaro.TypeAll.Tarikh;
             this.TdateEjra.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX5
@@ -590,10 +590,10 @@ namespace Bravara
             this.TDateSodur.Location = new System.Drawing.Point(764, 46);
             this.TDateSodur.MaxLength = 10;
             this.TDateSodur.Name = "TDateSodur";
-            this.TDateSodur.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateSodur.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateSodur.Size = new System.Drawing.Size(94, 20);
             this.TDateSodur.TabIndex = 2;
-            this.TDateSodur.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDateSodur.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDateSodur.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX1
@@ -619,10 +619,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(106, 20);
             this.TName.MaxLength = 200;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TName.Size = new System.Drawing.Size(752, 20);
             this.TName.TabIndex = 1;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.Matn;
+            this.TName.TypeAll = fensaro.TypeAll.Matn;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TSharh
@@ -637,10 +637,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(106, 72);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TSharh.Size = new System.Drawing.Size(752, 20);
             this.TSharh.TabIndex = 5;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.Matn;
+            this.TSharh.TypeAll = fensaro.TypeAll.Matn;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -758,10 +758,10 @@ namespace Bravara
             this.TIdS.Location = new System.Drawing.Point(955, 48);
             this.TIdS.MaxLength = 10;
             this.TIdS.Name = "TIdS";
-            this.TIdS.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TIdS.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TIdS.Size = new System.Drawing.Size(28, 20);
             this.TIdS.TabIndex = 231;
-            this.TIdS.TypeAll = FensaroTextbox.TypeAll.Adadi;
+            this.TIdS.TypeAll = fensaro.TypeAll.Adadi;
             this.TIdS.Visible = false;
             this.TIdS.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TIdS.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TIdS_KeyDown);
@@ -857,11 +857,11 @@ namespace Bravara
             this.TIdSakhteman1.Location = new System.Drawing.Point(774, 53);
             this.TIdSakhteman1.MaxLength = 150;
             this.TIdSakhteman1.Name = "TIdSakhteman1";
-            this.TIdSakhteman1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TIdSakhteman1.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TIdSakhteman1.ReadOnly = true;
             this.TIdSakhteman1.Size = new System.Drawing.Size(103, 20);
             this.TIdSakhteman1.TabIndex = 2;
-            this.TIdSakhteman1.TypeAll = FensaroTextbox.TypeAll.AdadTarikh;
+            this.TIdSakhteman1.TypeAll = fensaro.TypeAll.AdadTarikh;
             this.TIdSakhteman1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TIdSakhteman1.WatermarkText = "انتخاب با F1";
             this.TIdSakhteman1.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TIdSakhteman1_KeyDown);
@@ -879,10 +879,10 @@ namespace Bravara
             this.TNameSakhteman1.Location = new System.Drawing.Point(396, 53);
             this.TNameSakhteman1.MaxLength = 3;
             this.TNameSakhteman1.Name = "TNameSakhteman1";
-            this.TNameSakhteman1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNameSakhteman1.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNameSakhteman1.Size = new System.Drawing.Size(381, 20);
             this.TNameSakhteman1.TabIndex = 295;
-            this.TNameSakhteman1.TypeAll = FensaroTextbox.TypeAll.AdadTarikh;
+            this.TNameSakhteman1.TypeAll = fensaro.TypeAll.AdadTarikh;
             this.TNameSakhteman1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TMablagh1
@@ -897,10 +897,10 @@ namespace Bravara
             this.TMablagh1.Location = new System.Drawing.Point(152, 54);
             this.TMablagh1.MaxLength = 15;
             this.TMablagh1.Name = "TMablagh1";
-            this.TMablagh1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TMablagh1.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMablagh1.Size = new System.Drawing.Size(140, 20);
             this.TMablagh1.TabIndex = 3;
-            this.TMablagh1.TypeAll = FensaroTextbox.TypeAll.Pool;
+            this.TMablagh1.TypeAll = fensaro.TypeAll.Pool;
             this.TMablagh1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMablagh1.WatermarkText = "به ریال";
             // 
@@ -938,10 +938,10 @@ namespace Bravara
             this.TSharhD1.Location = new System.Drawing.Point(96, 80);
             this.TSharhD1.MaxLength = 150;
             this.TSharhD1.Name = "TSharhD1";
-            this.TSharhD1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Gheyrefaal;
+            this.TSharhD1.NoeEjbariAll = fensaro.NoeEjbariAll.Gheyrefaal;
             this.TSharhD1.Size = new System.Drawing.Size(781, 20);
             this.TSharhD1.TabIndex = 4;
-            this.TSharhD1.TypeAll = FensaroTextbox.TypeAll.AdadTarikh;
+            this.TSharhD1.TypeAll = fensaro.TypeAll.AdadTarikh;
             this.TSharhD1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // tabItem6
@@ -1185,30 +1185,30 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControl tabControl3;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel4;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhD;
+        internal fensaro.TextboxX_fensaroAll TSharhD;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TMablagh;
+        internal fensaro.TextboxX_fensaroAll TMablagh;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameSakhteman;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdSakhteman;
+        internal fensaro.TextboxX_fensaroAll TNameSakhteman;
+        internal fensaro.TextboxX_fensaroAll TIdSakhteman;
         internal DevComponents.DotNetBar.LabelX labelX16;
         private DevComponents.DotNetBar.TabItem tabItem4;
         private DevComponents.DotNetBar.TabItem tabItem2;
         private DevComponents.DotNetBar.TabControl tabControl2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateEtebar;
+        internal fensaro.TextboxX_fensaroAll TDateEtebar;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal FensaroTextbox.TextboxX_fensaroAll TdateEjra;
+        internal fensaro.TextboxX_fensaroAll TdateEjra;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateSodur;
+        internal fensaro.TextboxX_fensaroAll TDateSodur;
         internal DevComponents.DotNetBar.LabelX labelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal DevComponents.DotNetBar.LabelX labelX15;
         internal DevComponents.DotNetBar.LabelX labelX3;
         private DevComponents.DotNetBar.TabItem tabItem3;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdD;
+        internal fensaro.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TIdD;
         private System.Windows.Forms.ToolStripLabel TitleLabel;
         private System.Windows.Forms.ToolStripButton ExportexcelButton;
         public DevComponents.DotNetBar.TabControl tab1;
@@ -1221,16 +1221,16 @@ namespace Bravara
         private DevComponents.Editors.ComboItem comboItem24;
         private DevComponents.Editors.ComboItem comboItem25;
         internal Janus.Windows.GridEX.GridEX DgArshS;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhD1;
+        internal fensaro.TextboxX_fensaroAll TSharhD1;
         internal DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameSakhteman1;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdSakhteman1;
+        internal fensaro.TextboxX_fensaroAll TNameSakhteman1;
+        internal fensaro.TextboxX_fensaroAll TIdSakhteman1;
         internal DevComponents.DotNetBar.LabelX labelX11;
         private DevComponents.DotNetBar.TabControl tabControl1;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel6;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdS;
+        internal fensaro.TextboxX_fensaroAll TIdS;
         internal DevComponents.DotNetBar.LabelX labelX7;
-        internal FensaroTextbox.TextboxX_fensaroAll TMablagh1;
+        internal fensaro.TextboxX_fensaroAll TMablagh1;
         internal DevComponents.DotNetBar.LabelX labelX13;
         private DevComponents.DotNetBar.TabItem tabItem6;
         private System.Windows.Forms.ToolStripButton toolStripButton1;

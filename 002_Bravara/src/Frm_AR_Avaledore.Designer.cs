@@ -19,7 +19,7 @@ namespace Bravara
             Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(Frm_AR_Avaledore));
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
-            this.TDate = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDate = new fensaro.TextboxX_fensaroAll();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.ContextMenuStrip1 = new System.Windows.Forms.ContextMenuStrip(this.components);
             this.ToolStripSeparator6 = new System.Windows.Forms.ToolStripSeparator();
@@ -76,10 +76,10 @@ namespace Bravara
             this.TDate.Location = new System.Drawing.Point(871, 2);
             this.TDate.MaxLength = 10;
             this.TDate.Name = "TDate";
-            this.TDate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDate.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDate.Size = new System.Drawing.Size(94, 20);
             this.TDate.TabIndex = 176;
-            this.TDate.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate.TypeAll = fensaro.TypeAll.Date;
             this.TDate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDate.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDate_KeyDown);
             // 
@@ -339,6 +339,6 @@ namespace Bravara
         private System.Windows.Forms.ToolStripMenuItem toolStripMenuItem3;
         private System.Windows.Forms.ToolStripSeparator toolStripSeparator3;
         private System.Windows.Forms.ToolStripLabel toolStripLabel1;
-        internal FensaroTextbox.TextboxX_fensaroAll TDate;
+        internal fensaro.TextboxX_fensaroAll TDate;
     }
 }

@@ -932,20 +932,20 @@ namespace Bravara
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.tabControl2 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TSharh = new ChekadTextbox.TextboxX_chekadAll();
+            this.TSharh = new fensaro.TextboxX_chekadAll();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
-            this.TGharb = new ChekadTextbox.TextboxX_chekadAll();
-            this.TJonub = new ChekadTextbox.TextboxX_chekadAll();
-            this.TShomal = new ChekadTextbox.TextboxX_chekadAll();
-            this.TSharg = new ChekadTextbox.TextboxX_chekadAll();
+            this.TGharb = new fensaro.TextboxX_chekadAll();
+            this.TJonub = new fensaro.TextboxX_chekadAll();
+            this.TShomal = new fensaro.TextboxX_chekadAll();
+            this.TSharg = new fensaro.TextboxX_chekadAll();
             this.labelX12 = new DevComponents.DotNetBar.LabelX();
             this.labelX13 = new DevComponents.DotNetBar.LabelX();
             this.labelX14 = new DevComponents.DotNetBar.LabelX();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
             this.ChGheyrefaal = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TBolukName = new ChekadTextbox.TextboxX_chekadAll();
+            this.TBolukName = new fensaro.TextboxX_chekadAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new ChekadTextbox.TextboxX_chekadAll();
+            this.TId = new fensaro.TextboxX_chekadAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
             this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -953,12 +953,12 @@ namespace Bravara
             this.Dgsub = new Janus.Windows.GridEX.GridEX();
             this.tabControl3 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel4 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TSharhsub = new ChekadTextbox.TextboxX_chekadAll();
+            this.TSharhsub = new fensaro.TextboxX_chekadAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
             this.Chgheyrefaalsub = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TNamesub = new ChekadTextbox.TextboxX_chekadAll();
+            this.TNamesub = new fensaro.TextboxX_chekadAll();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
-            this.TIdsub = new ChekadTextbox.TextboxX_chekadAll();
+            this.TIdsub = new fensaro.TextboxX_chekadAll();
             this.labelX10 = new DevComponents.DotNetBar.LabelX();
             this.tabItem4 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
@@ -1242,10 +1242,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(115, 97);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TSharh.Size = new System.Drawing.Size(753, 20);
             this.TSharh.TabIndex = 7;
-            this.TSharh.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TSharh.TypeAll = fensaro.TypeAll.Hame;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -1269,10 +1269,10 @@ namespace Bravara
             this.TGharb.Location = new System.Drawing.Point(115, 71);
             this.TGharb.MaxLength = 200;
             this.TGharb.Name = "TGharb";
-            this.TGharb.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TGharb.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TGharb.Size = new System.Drawing.Size(347, 20);
             this.TGharb.TabIndex = 6;
-            this.TGharb.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TGharb.TypeAll = fensaro.TypeAll.Hame;
             this.TGharb.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TJonub
@@ -1284,10 +1284,10 @@ namespace Bravara
             this.TJonub.Location = new System.Drawing.Point(115, 45);
             this.TJonub.MaxLength = 200;
             this.TJonub.Name = "TJonub";
-            this.TJonub.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TJonub.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TJonub.Size = new System.Drawing.Size(347, 20);
             this.TJonub.TabIndex = 4;
-            this.TJonub.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TJonub.TypeAll = fensaro.TypeAll.Hame;
             this.TJonub.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShomal
@@ -1299,10 +1299,10 @@ namespace Bravara
             this.TShomal.Location = new System.Drawing.Point(522, 45);
             this.TShomal.MaxLength = 200;
             this.TShomal.Name = "TShomal";
-            this.TShomal.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TShomal.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TShomal.Size = new System.Drawing.Size(346, 20);
             this.TShomal.TabIndex = 3;
-            this.TShomal.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TShomal.TypeAll = fensaro.TypeAll.Hame;
             this.TShomal.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharg
@@ -1314,10 +1314,10 @@ namespace Bravara
             this.TSharg.Location = new System.Drawing.Point(521, 71);
             this.TSharg.MaxLength = 200;
             this.TSharg.Name = "TSharg";
-            this.TSharg.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TSharg.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TSharg.Size = new System.Drawing.Size(347, 20);
             this.TSharg.TabIndex = 5;
-            this.TSharg.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TSharg.TypeAll = fensaro.TypeAll.Hame;
             this.TSharg.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX12
@@ -1385,10 +1385,10 @@ namespace Bravara
             this.TBolukName.Location = new System.Drawing.Point(180, 19);
             this.TBolukName.MaxLength = 200;
             this.TBolukName.Name = "TBolukName";
-            this.TBolukName.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ejbari;
+            this.TBolukName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TBolukName.Size = new System.Drawing.Size(470, 20);
             this.TBolukName.TabIndex = 2;
-            this.TBolukName.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TBolukName.TypeAll = fensaro.TypeAll.Hame;
             this.TBolukName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX5
@@ -1411,11 +1411,11 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(731, 19);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(137, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = ChekadTextbox.TypeAll.Adad;
+            this.TId.TypeAll = fensaro.TypeAll.Adad;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -1534,10 +1534,10 @@ namespace Bravara
             this.TSharhsub.Location = new System.Drawing.Point(118, 31);
             this.TSharhsub.MaxLength = 200;
             this.TSharhsub.Name = "TSharhsub";
-            this.TSharhsub.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TSharhsub.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TSharhsub.Size = new System.Drawing.Size(753, 20);
             this.TSharhsub.TabIndex = 3;
-            this.TSharhsub.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TSharhsub.TypeAll = fensaro.TypeAll.Hame;
             this.TSharhsub.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhsub.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhsub_KeyDown);
             // 
@@ -1573,10 +1573,10 @@ namespace Bravara
             this.TNamesub.Location = new System.Drawing.Point(183, 5);
             this.TNamesub.MaxLength = 200;
             this.TNamesub.Name = "TNamesub";
-            this.TNamesub.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ejbari;
+            this.TNamesub.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNamesub.Size = new System.Drawing.Size(470, 20);
             this.TNamesub.TabIndex = 2;
-            this.TNamesub.TypeAll = ChekadTextbox.TypeAll.Hame;
+            this.TNamesub.TypeAll = fensaro.TypeAll.Hame;
             this.TNamesub.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX9
@@ -1599,11 +1599,11 @@ namespace Bravara
             this.TIdsub.Location = new System.Drawing.Point(734, 5);
             this.TIdsub.MaxLength = 9;
             this.TIdsub.Name = "TIdsub";
-            this.TIdsub.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.GheyreEjbari;
+            this.TIdsub.NoeEjbariAll = fensaro.NoeEjbariAll.GheyreEjbari;
             this.TIdsub.ShortcutsEnabled = false;
             this.TIdsub.Size = new System.Drawing.Size(137, 20);
             this.TIdsub.TabIndex = 1;
-            this.TIdsub.TypeAll = ChekadTextbox.TypeAll.Adad;
+            this.TIdsub.TypeAll = fensaro.TypeAll.Adad;
             this.TIdsub.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdsub.TextChanged += new System.EventHandler(this.TIdsub_TextChanged);
             // 
@@ -1704,29 +1704,29 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControl tabControl2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChGheyrefaal;
-        internal ChekadTextbox.TextboxX_chekadAll TBolukName;
+        internal fensaro.TextboxX_chekadAll TBolukName;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal ChekadTextbox.TextboxX_chekadAll TId;
+        internal fensaro.TextboxX_chekadAll TId;
         internal DevComponents.DotNetBar.LabelX LabelX1;
         private DevComponents.DotNetBar.TabItem tabItem3;
-        internal ChekadTextbox.TextboxX_chekadAll TGharb;
-        internal ChekadTextbox.TextboxX_chekadAll TJonub;
-        internal ChekadTextbox.TextboxX_chekadAll TShomal;
-        internal ChekadTextbox.TextboxX_chekadAll TSharg;
+        internal fensaro.TextboxX_chekadAll TGharb;
+        internal fensaro.TextboxX_chekadAll TJonub;
+        internal fensaro.TextboxX_chekadAll TShomal;
+        internal fensaro.TextboxX_chekadAll TSharg;
         internal DevComponents.DotNetBar.LabelX labelX12;
         internal DevComponents.DotNetBar.LabelX labelX13;
         internal DevComponents.DotNetBar.LabelX labelX14;
         internal DevComponents.DotNetBar.LabelX labelX15;
-        internal ChekadTextbox.TextboxX_chekadAll TSharh;
+        internal fensaro.TextboxX_chekadAll TSharh;
         internal DevComponents.DotNetBar.LabelX labelX3;
         private DevComponents.DotNetBar.TabControl tabControl3;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel4;
-        internal ChekadTextbox.TextboxX_chekadAll TSharhsub;
+        internal fensaro.TextboxX_chekadAll TSharhsub;
         internal DevComponents.DotNetBar.LabelX labelX2;
         internal DevComponents.DotNetBar.Controls.CheckBoxX Chgheyrefaalsub;
-        internal ChekadTextbox.TextboxX_chekadAll TNamesub;
+        internal fensaro.TextboxX_chekadAll TNamesub;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal ChekadTextbox.TextboxX_chekadAll TIdsub;
+        internal fensaro.TextboxX_chekadAll TIdsub;
         internal DevComponents.DotNetBar.LabelX labelX10;
         private DevComponents.DotNetBar.TabItem tabItem4;
         private System.Windows.Forms.ToolStripLabel TitleLabel;

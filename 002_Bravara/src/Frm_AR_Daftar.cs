@@ -22,12 +22,12 @@ namespace Bravara
 		private DevComponents.DotNetBar.TabControl tabControl2;
 		private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
 		internal DevComponents.DotNetBar.LabelX labelX3;
-		internal ChekadTextbox.TextboxX_chekadAll TAzdate;
-		internal ChekadTextbox.TextboxX_chekadAll TName;
+		internal fensaro.TextboxX_chekadAll TAzdate;
+		internal fensaro.TextboxX_chekadAll TName;
 		internal DevComponents.DotNetBar.LabelX labelX5;
-		internal ChekadTextbox.TextboxX_chekadAll TTadate;
+		internal fensaro.TextboxX_chekadAll TTadate;
 		internal DevComponents.DotNetBar.LabelX LabelX1;
-		internal ChekadTextbox.TextboxX_chekadAll TLastName;
+		internal fensaro.TextboxX_chekadAll TLastName;
 		private DevComponents.DotNetBar.TabItem tabItem3;
 		internal System.Windows.Forms.ContextMenuStrip ContextMenuStrip1;
 		internal System.Windows.Forms.ToolStripSeparator ToolStripSeparator6;
@@ -445,12 +445,12 @@ namespace Bravara
             this.tabControl2 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
-            this.TAzdate = new ChekadTextbox.TextboxX_chekadAll();
-            this.TName = new ChekadTextbox.TextboxX_chekadAll();
+            this.TAzdate = new fensaro.TextboxX_chekadAll();
+            this.TName = new fensaro.TextboxX_chekadAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TTadate = new ChekadTextbox.TextboxX_chekadAll();
+            this.TTadate = new fensaro.TextboxX_chekadAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TLastName = new ChekadTextbox.TextboxX_chekadAll();
+            this.TLastName = new fensaro.TextboxX_chekadAll();
             this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -606,10 +606,10 @@ namespace Bravara
             this.TAzdate.Location = new System.Drawing.Point(667, 26);
             this.TAzdate.MaxLength = 10;
             this.TAzdate.Name = "TAzdate";
-            this.TAzdate.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ekhtiari;
+            this.TAzdate.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TAzdate.Size = new System.Drawing.Size(123, 20);
             this.TAzdate.TabIndex = 2;
-            this.TAzdate.TypeAll = ChekadTextbox.TypeAll.Tarikh;
+            this.TAzdate.TypeAll = fensaro.TypeAll.Tarikh;
             this.TAzdate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAzdate.TextChanged += new System.EventHandler(this.TAzdate_TextChanged);
             // 
@@ -623,10 +623,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(160, 0);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ekhtiari;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TName.Size = new System.Drawing.Size(316, 20);
             this.TName.TabIndex = 209;
-            this.TName.TypeAll = ChekadTextbox.TypeAll.Matn;
+            this.TName.TypeAll = fensaro.TypeAll.Matn;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TName.TextChanged += new System.EventHandler(this.TName_TextChanged);
             // 
@@ -650,10 +650,10 @@ namespace Bravara
             this.TTadate.Location = new System.Drawing.Point(160, 26);
             this.TTadate.MaxLength = 10;
             this.TTadate.Name = "TTadate";
-            this.TTadate.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ekhtiari;
+            this.TTadate.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TTadate.Size = new System.Drawing.Size(109, 20);
             this.TTadate.TabIndex = 3;
-            this.TTadate.TypeAll = ChekadTextbox.TypeAll.Tarikh;
+            this.TTadate.TypeAll = fensaro.TypeAll.Tarikh;
             this.TTadate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TTadate.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TTadate_KeyDown);
             this.TTadate.TextChanged += new System.EventHandler(this.TTadate_TextChanged);
@@ -678,10 +678,10 @@ namespace Bravara
             this.TLastName.Location = new System.Drawing.Point(473, 0);
             this.TLastName.MaxLength = 150;
             this.TLastName.Name = "TLastName";
-            this.TLastName.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Ekhtiari;
+            this.TLastName.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TLastName.Size = new System.Drawing.Size(317, 20);
             this.TLastName.TabIndex = 1;
-            this.TLastName.TypeAll = ChekadTextbox.TypeAll.Matn;
+            this.TLastName.TypeAll = fensaro.TypeAll.Matn;
             this.TLastName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TLastName.WatermarkText = "انتخاب با F1";
             this.TLastName.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TLastName_KeyDown);

@@ -21,15 +21,15 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
         internal Janus.Windows.GridEX.GridEX DgF1;
         internal DevComponents.DotNetBar.LabelX labelX1;
-        internal ChekadTextbox.TextboxX_chekadAll Mablagh;
+        internal fensaro.TextboxX_chekadAll Mablagh;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal ChekadTextbox.TextboxX_chekadAll Tarikh;
+        internal fensaro.TextboxX_chekadAll Tarikh;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal ChekadTextbox.TextboxX_chekadAll Sharh;
+        internal fensaro.TextboxX_chekadAll Sharh;
         internal DevComponents.DotNetBar.LabelX labelX3;
-        internal ChekadTextbox.TextboxX_chekadAll Bank;
+        internal fensaro.TextboxX_chekadAll Bank;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal ChekadTextbox.TextboxX_chekadAll ShomareFish;
+        internal fensaro.TextboxX_chekadAll ShomareFish;
 
         System.ComponentModel.IContainer components = null;
 
@@ -60,15 +60,15 @@ namespace Bravara
             this.toolStripSeparator = new System.Windows.Forms.ToolStripSeparator();
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.Sharh = new ChekadTextbox.TextboxX_chekadAll();
+            this.Sharh = new fensaro.TextboxX_chekadAll();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
-            this.Bank = new ChekadTextbox.TextboxX_chekadAll();
+            this.Bank = new fensaro.TextboxX_chekadAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.ShomareFish = new ChekadTextbox.TextboxX_chekadAll();
+            this.ShomareFish = new fensaro.TextboxX_chekadAll();
             this.labelX1 = new DevComponents.DotNetBar.LabelX();
-            this.Mablagh = new ChekadTextbox.TextboxX_chekadAll();
+            this.Mablagh = new fensaro.TextboxX_chekadAll();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
-            this.Tarikh = new ChekadTextbox.TextboxX_chekadAll();
+            this.Tarikh = new fensaro.TextboxX_chekadAll();
             ((System.ComponentModel.ISupportInitialize)(this.OfficeFormAdorner1)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.DgF1)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.BindingNavigator1)).BeginInit();
@@ -251,11 +251,11 @@ namespace Bravara
             this.Sharh.Location = new System.Drawing.Point(186, 476);
             this.Sharh.MaxLength = 150;
             this.Sharh.Name = "Sharh";
-            this.Sharh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Optional;
+            this.Sharh.NoeEjbariAll = fensaro.NoeEjbariAll.Optional;
             this.Sharh.ShortcutsEnabled = false;
             this.Sharh.Size = new System.Drawing.Size(474, 20);
             this.Sharh.TabIndex = 5;
-            this.Sharh.TypeAll = ChekadTextbox.TypeAll.Text;
+            this.Sharh.TypeAll = fensaro.TypeAll.Text;
             this.Sharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Sharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Sharh_KeyDown);
             // 
@@ -279,12 +279,12 @@ namespace Bravara
             this.Bank.Location = new System.Drawing.Point(410, 450);
             this.Bank.MaxLength = 9;
             this.Bank.Name = "Bank";
-            this.Bank.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Required;
+            this.Bank.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.Bank.ReadOnly = true;
             this.Bank.ShortcutsEnabled = false;
             this.Bank.Size = new System.Drawing.Size(250, 20);
             this.Bank.TabIndex = 3;
-            this.Bank.TypeAll = ChekadTextbox.TypeAll.Lookup;
+            this.Bank.TypeAll = fensaro.TypeAll.Lookup;
             this.Bank.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Bank.WatermarkText = "انتخاب با F1";
             this.Bank.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Bank_KeyDown);
@@ -309,11 +309,11 @@ namespace Bravara
             this.ShomareFish.Location = new System.Drawing.Point(186, 450);
             this.ShomareFish.MaxLength = 20;
             this.ShomareFish.Name = "ShomareFish";
-            this.ShomareFish.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Required;
+            this.ShomareFish.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.ShomareFish.ShortcutsEnabled = false;
             this.ShomareFish.Size = new System.Drawing.Size(158, 20);
             this.ShomareFish.TabIndex = 4;
-            this.ShomareFish.TypeAll = ChekadTextbox.TypeAll.Text;
+            this.ShomareFish.TypeAll = fensaro.TypeAll.Text;
             this.ShomareFish.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX1
@@ -336,11 +336,11 @@ namespace Bravara
             this.Mablagh.Location = new System.Drawing.Point(186, 424);
             this.Mablagh.MaxLength = 15;
             this.Mablagh.Name = "Mablagh";
-            this.Mablagh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Required;
+            this.Mablagh.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.Mablagh.ShortcutsEnabled = false;
             this.Mablagh.Size = new System.Drawing.Size(158, 20);
             this.Mablagh.TabIndex = 2;
-            this.Mablagh.TypeAll = ChekadTextbox.TypeAll.Money;
+            this.Mablagh.TypeAll = fensaro.TypeAll.Money;
             this.Mablagh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.Mablagh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Mablagh_KeyDown);
             // 
@@ -364,11 +364,11 @@ namespace Bravara
             this.Tarikh.Location = new System.Drawing.Point(559, 424);
             this.Tarikh.MaxLength = 10;
             this.Tarikh.Name = "Tarikh";
-            this.Tarikh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Required;
+            this.Tarikh.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.Tarikh.ShortcutsEnabled = false;
             this.Tarikh.Size = new System.Drawing.Size(101, 20);
             this.Tarikh.TabIndex = 1;
-            this.Tarikh.TypeAll = ChekadTextbox.TypeAll.Date;
+            this.Tarikh.TypeAll = fensaro.TypeAll.Date;
             this.Tarikh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Frm_AR_Daryaft

@@ -28,32 +28,32 @@ namespace Bravara
             this.tabControl2 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
             this.ChSaken = new System.Windows.Forms.CheckBox();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
             this.labelX11 = new DevComponents.DotNetBar.LabelX();
             this.CoMablagh = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.comboItem40 = new DevComponents.Editors.ComboItem();
             this.comboItem41 = new DevComponents.Editors.ComboItem();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
-            this.textboxX_fensaro3 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
+            this.textboxX_fensaro3 = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TIdhesab = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdhesab = new fensaro.TextboxX_fensaroAll();
             this.tabItem3 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabControlPanel2 = new DevComponents.DotNetBar.TabControlPanel();
             this.DgNahve = new Janus.Windows.GridEX.GridEX();
             this.tabControl3 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel4 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TIdD = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdD = new fensaro.TextboxX_fensaroAll();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
-            this.TSharhNahve = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TDateEtebar = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharhNahve = new fensaro.TextboxX_fensaroAll();
+            this.TDateEtebar = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
-            this.TDateEjra = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDateEjra = new fensaro.TextboxX_fensaroAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TDateSodur = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDateSodur = new fensaro.TextboxX_fensaroAll();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
             this.BFormol = new DevComponents.DotNetBar.ButtonX();
             this.labelX18 = new DevComponents.DotNetBar.LabelX();
@@ -64,7 +64,7 @@ namespace Bravara
             this.comboItem1 = new DevComponents.Editors.ComboItem();
             this.comboItem2 = new DevComponents.Editors.ComboItem();
             this.lMablagh = new DevComponents.DotNetBar.LabelX();
-            this.TmablaghSabet = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TmablaghSabet = new fensaro.TextboxX_fensaroAll();
             this.tabItem4 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
@@ -245,10 +245,10 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(922, 7);
             this.TId.MaxLength = 15;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId.Size = new System.Drawing.Size(62, 20);
             this.TId.TabIndex = 222;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TId.TypeAll = fensaro.TypeAll.Adad;
             this.TId.Visible = false;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -315,10 +315,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(172, 62);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharh.Size = new System.Drawing.Size(630, 20);
             this.TSharh.TabIndex = 3;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.Harf;
+            this.TSharh.TypeAll = fensaro.TypeAll.Harf;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -332,10 +332,10 @@ namespace Bravara
             this.textboxX_fensaro3.Location = new System.Drawing.Point(172, 36);
             this.textboxX_fensaro3.MaxLength = 3;
             this.textboxX_fensaro3.Name = "textboxX_fensaro3";
-            this.textboxX_fensaro3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.textboxX_fensaro3.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.textboxX_fensaro3.Size = new System.Drawing.Size(494, 20);
             this.textboxX_fensaro3.TabIndex = 209;
-            this.textboxX_fensaro3.TypeAll = FensaroTextbox.TypeAll.Harf;
+            this.textboxX_fensaro3.TypeAll = fensaro.TypeAll.Harf;
             this.textboxX_fensaro3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX5
@@ -358,10 +358,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(357, 10);
             this.TName.MaxLength = 200;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TName.Size = new System.Drawing.Size(445, 20);
             this.TName.TabIndex = 1;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.Harf;
+            this.TName.TypeAll = fensaro.TypeAll.Harf;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // LabelX1
@@ -385,10 +385,10 @@ namespace Bravara
             this.TIdhesab.Location = new System.Drawing.Point(665, 36);
             this.TIdhesab.MaxLength = 3;
             this.TIdhesab.Name = "TIdhesab";
-            this.TIdhesab.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TIdhesab.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TIdhesab.Size = new System.Drawing.Size(137, 20);
             this.TIdhesab.TabIndex = 205;
-            this.TIdhesab.TypeAll = FensaroTextbox.TypeAll.Harf;
+            this.TIdhesab.TypeAll = fensaro.TypeAll.Harf;
             this.TIdhesab.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdhesab.WatermarkText = "انتخاب با F1";
             // 
@@ -502,10 +502,10 @@ namespace Bravara
             this.TIdD.Location = new System.Drawing.Point(945, 21);
             this.TIdD.MaxLength = 15;
             this.TIdD.Name = "TIdD";
-            this.TIdD.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TIdD.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TIdD.Size = new System.Drawing.Size(54, 20);
             this.TIdD.TabIndex = 237;
-            this.TIdD.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TIdD.TypeAll = fensaro.TypeAll.Adad;
             this.TIdD.Visible = false;
             this.TIdD.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdD.TextChanged += new System.EventHandler(this.TIdD_TextChanged);
@@ -530,10 +530,10 @@ namespace Bravara
             this.TSharhNahve.Location = new System.Drawing.Point(125, 53);
             this.TSharhNahve.MaxLength = 200;
             this.TSharhNahve.Name = "TSharhNahve";
-            this.TSharhNahve.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharhNahve.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharhNahve.Size = new System.Drawing.Size(708, 20);
             this.TSharhNahve.TabIndex = 6;
-            this.TSharhNahve.TypeAll = FensaroTextbox.TypeAll.Harf;
+            this.TSharhNahve.TypeAll = fensaro.TypeAll.Harf;
             this.TSharhNahve.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhNahve.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhNahve_KeyDown);
             // 
@@ -546,10 +546,10 @@ namespace Bravara
             this.TDateEtebar.Location = new System.Drawing.Point(127, 1);
             this.TDateEtebar.MaxLength = 10;
             this.TDateEtebar.Name = "TDateEtebar";
-            this.TDateEtebar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TDateEtebar.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TDateEtebar.Size = new System.Drawing.Size(94, 20);
             this.TDateEtebar.TabIndex = 3;
-            this.TDateEtebar.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDateEtebar.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDateEtebar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX6
@@ -572,10 +572,10 @@ namespace Bravara
             this.TDateEjra.Location = new System.Drawing.Point(422, 0);
             this.TDateEjra.MaxLength = 10;
             this.TDateEjra.Name = "TDateEjra";
-            this.TDateEjra.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateEjra.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateEjra.Size = new System.Drawing.Size(94, 20);
             this.TDateEjra.TabIndex = 2;
-            this.TDateEjra.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDateEjra.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDateEjra.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDateEjra.TextChanged += new System.EventHandler(this.TDateEjra_TextChanged);
             // 
@@ -599,10 +599,10 @@ namespace Bravara
             this.TDateSodur.Location = new System.Drawing.Point(739, 1);
             this.TDateSodur.MaxLength = 10;
             this.TDateSodur.Name = "TDateSodur";
-            this.TDateSodur.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDateSodur.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDateSodur.Size = new System.Drawing.Size(94, 20);
             this.TDateSodur.TabIndex = 1;
-            this.TDateSodur.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDateSodur.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDateSodur.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDateSodur.TextChanged += new System.EventHandler(this.TDateSodur_TextChanged);
             // 
@@ -712,10 +712,10 @@ namespace Bravara
             this.TmablaghSabet.Location = new System.Drawing.Point(380, 26);
             this.TmablaghSabet.MaxLength = 15;
             this.TmablaghSabet.Name = "TmablaghSabet";
-            this.TmablaghSabet.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TmablaghSabet.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TmablaghSabet.Size = new System.Drawing.Size(137, 20);
             this.TmablaghSabet.TabIndex = 5;
-            this.TmablaghSabet.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TmablaghSabet.TypeAll = fensaro.TypeAll.Mablagh;
             this.TmablaghSabet.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem4
@@ -930,12 +930,12 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControl tabControl2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel3;
         internal DevComponents.DotNetBar.LabelX labelX3;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
-        internal FensaroTextbox.TextboxX_fensaroAll textboxX_fensaro3;
+        internal fensaro.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll textboxX_fensaro3;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TName;
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdhesab;
+        internal fensaro.TextboxX_fensaroAll TIdhesab;
         private DevComponents.DotNetBar.TabItem tabItem3;
         private DevComponents.DotNetBar.TabControl tabControl3;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel4;
@@ -946,23 +946,23 @@ namespace Bravara
         internal DevComponents.Editors.ComboItem comboItem6;
         private DevComponents.Editors.ComboItem comboItem7;
         internal DevComponents.DotNetBar.LabelX lMablagh;
-        internal FensaroTextbox.TextboxX_fensaroAll TmablaghSabet;
+        internal fensaro.TextboxX_fensaroAll TmablaghSabet;
         private DevComponents.DotNetBar.TabItem tabItem4;
         internal DevComponents.DotNetBar.LabelX labelX11;
         internal DevComponents.DotNetBar.Controls.ComboBoxEx CoMablagh;
         internal DevComponents.Editors.ComboItem comboItem40;
         internal DevComponents.Editors.ComboItem comboItem41;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateEtebar;
+        internal fensaro.TextboxX_fensaroAll TDateEtebar;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateEjra;
+        internal fensaro.TextboxX_fensaroAll TDateEjra;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateSodur;
+        internal fensaro.TextboxX_fensaroAll TDateSodur;
         internal DevComponents.DotNetBar.LabelX labelX7;
         internal DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhNahve;
+        internal fensaro.TextboxX_fensaroAll TSharhNahve;
         private System.Windows.Forms.ToolStripLabel TitleLabel;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
-        internal FensaroTextbox.TextboxX_fensaroAll TIdD;
+        internal fensaro.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TIdD;
         internal Janus.Windows.Ribbon.OfficeFormAdorner OfficeFormAdorner1;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         public DevComponents.DotNetBar.TabControl tab1;

@@ -4,7 +4,7 @@ using System.Data;
 using System.Windows.Forms;
 using Janus.Windows.GridEX;
 using FarsiMessageBox;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using System.Drawing.Imaging;
 using System.Drawing.Printing;

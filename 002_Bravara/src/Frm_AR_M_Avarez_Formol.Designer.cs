@@ -33,13 +33,13 @@ namespace Bravara
             Janus.Windows.GridEX.GridEXLayout DgP_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             Janus.Windows.GridEX.GridEXLayout DgForm_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             this.tabControlPanel3 = new DevComponents.DotNetBar.TabControlPanel();
-            this.TId = new ChekadTextbox.TextboxX_chekadAll();
+            this.TId = new fensaro.TextboxX_chekadAll();
             this.button1 = new System.Windows.Forms.Button();
             this.listFa = new System.Windows.Forms.ListBox();
             this.listEn = new System.Windows.Forms.ListBox();
             this.groupBox1 = new System.Windows.Forms.GroupBox();
-            this.textboxX_chekad1 = new ChekadTextbox.TextboxX_chekadAll();
-            this.textboxX_chekad2 = new ChekadTextbox.TextboxX_chekadAll();
+            this.textboxX_chekad1 = new fensaro.TextboxX_chekadAll();
+            this.textboxX_chekad2 = new fensaro.TextboxX_chekadAll();
             this.GroupPanel6 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.BBozog = new DevComponents.DotNetBar.ButtonX();
             this.BOR = new DevComponents.DotNetBar.ButtonX();
@@ -69,8 +69,8 @@ namespace Bravara
             this.BMenha = new DevComponents.DotNetBar.ButtonX();
             this.BTagsim = new DevComponents.DotNetBar.ButtonX();
             this.groupBox6 = new System.Windows.Forms.GroupBox();
-            this.TMohasebeFa = new ChekadTextbox.TextboxX_chekadAll();
-            this.TMohasebeEn = new ChekadTextbox.TextboxX_chekadAll();
+            this.TMohasebeFa = new fensaro.TextboxX_chekadAll();
+            this.TMohasebeEn = new fensaro.TextboxX_chekadAll();
             this.groupBox5 = new System.Windows.Forms.GroupBox();
             this.checkBoxX2 = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.checkBoxX1 = new DevComponents.DotNetBar.Controls.CheckBoxX();
@@ -141,10 +141,10 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(270, 422);
             this.TId.MaxLength = 15;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.ejbari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TId.Size = new System.Drawing.Size(62, 20);
             this.TId.TabIndex = 223;
-            this.TId.TypeAll = ChekadTextbox.TypeAll.Int;
+            this.TId.TypeAll = fensaro.TypeAll.Int;
             this.TId.Visible = false;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
@@ -202,11 +202,11 @@ namespace Bravara
             this.textboxX_chekad1.MaxLength = 150;
             this.textboxX_chekad1.Multiline = true;
             this.textboxX_chekad1.Name = "textboxX_chekad1";
-            this.textboxX_chekad1.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.ejbari;
+            this.textboxX_chekad1.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.textboxX_chekad1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical;
             this.textboxX_chekad1.Size = new System.Drawing.Size(614, 89);
             this.textboxX_chekad1.TabIndex = 189;
-            this.textboxX_chekad1.TypeAll = ChekadTextbox.TypeAll.Str;
+            this.textboxX_chekad1.TypeAll = fensaro.TypeAll.Str;
             this.textboxX_chekad1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // textboxX_chekad2
@@ -221,12 +221,12 @@ namespace Bravara
             this.textboxX_chekad2.MaxLength = 150;
             this.textboxX_chekad2.Multiline = true;
             this.textboxX_chekad2.Name = "textboxX_chekad2";
-            this.textboxX_chekad2.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.ejbari;
+            this.textboxX_chekad2.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.textboxX_chekad2.RightToLeft = System.Windows.Forms.RightToLeft.No;
             this.textboxX_chekad2.ScrollBars = System.Windows.Forms.ScrollBars.Vertical;
             this.textboxX_chekad2.Size = new System.Drawing.Size(614, 10);
             this.textboxX_chekad2.TabIndex = 188;
-            this.textboxX_chekad2.TypeAll = ChekadTextbox.TypeAll.Str;
+            this.textboxX_chekad2.TypeAll = fensaro.TypeAll.Str;
             this.textboxX_chekad2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // GroupPanel6
@@ -619,11 +619,11 @@ namespace Bravara
             this.TMohasebeFa.MaxLength = 150;
             this.TMohasebeFa.Multiline = true;
             this.TMohasebeFa.Name = "TMohasebeFa";
-            this.TMohasebeFa.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.ejbari;
+            this.TMohasebeFa.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMohasebeFa.ScrollBars = System.Windows.Forms.ScrollBars.Vertical;
             this.TMohasebeFa.Size = new System.Drawing.Size(534, 126);
             this.TMohasebeFa.TabIndex = 189;
-            this.TMohasebeFa.TypeAll = ChekadTextbox.TypeAll.Str;
+            this.TMohasebeFa.TypeAll = fensaro.TypeAll.Str;
             this.TMohasebeFa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TMohasebeEn
@@ -638,13 +638,13 @@ namespace Bravara
             this.TMohasebeEn.MaxLength = 150;
             this.TMohasebeEn.Multiline = true;
             this.TMohasebeEn.Name = "TMohasebeEn";
-            this.TMohasebeEn.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.ejbari;
+            this.TMohasebeEn.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMohasebeEn.ReadOnly = true;
             this.TMohasebeEn.RightToLeft = System.Windows.Forms.RightToLeft.No;
             this.TMohasebeEn.ScrollBars = System.Windows.Forms.ScrollBars.Vertical;
             this.TMohasebeEn.Size = new System.Drawing.Size(534, 119);
             this.TMohasebeEn.TabIndex = 188;
-            this.TMohasebeEn.TypeAll = ChekadTextbox.TypeAll.Str;
+            this.TMohasebeEn.TypeAll = fensaro.TypeAll.Str;
             this.TMohasebeEn.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMohasebeEn.MouseDown += new System.Windows.Forms.MouseEventHandler(this.TMohasebeEn_MouseDown);
             this.TMohasebeEn.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMohasebeEn_KeyUp);
@@ -917,8 +917,8 @@ namespace Bravara
         internal DevComponents.DotNetBar.ButtonX BMenha;
         internal DevComponents.DotNetBar.ButtonX BTagsim;
         private System.Windows.Forms.GroupBox groupBox6;
-        internal ChekadTextbox.TextboxX_chekadAll TMohasebeFa;
-        internal ChekadTextbox.TextboxX_chekadAll TMohasebeEn;
+        internal fensaro.TextboxX_chekadAll TMohasebeFa;
+        internal fensaro.TextboxX_chekadAll TMohasebeEn;
         private System.Windows.Forms.GroupBox groupBox5;
         internal DevComponents.DotNetBar.Controls.CheckBoxX checkBoxX2;
         internal DevComponents.DotNetBar.Controls.CheckBoxX checkBoxX1;
@@ -926,8 +926,8 @@ namespace Bravara
         internal Janus.Windows.GridEX.GridEX DgP;
         internal Janus.Windows.GridEX.GridEX DgForm;
         private System.Windows.Forms.GroupBox groupBox1;
-        internal ChekadTextbox.TextboxX_chekadAll textboxX_chekad1;
-        internal ChekadTextbox.TextboxX_chekadAll textboxX_chekad2;
+        internal fensaro.TextboxX_chekadAll textboxX_chekad1;
+        internal fensaro.TextboxX_chekadAll textboxX_chekad2;
         internal System.Windows.Forms.BindingNavigator BindingNavigator1;
         internal System.Windows.Forms.ToolStripSeparator BindingNavigatorSeparator;
         internal System.Windows.Forms.ToolStripButton SaveButton;
@@ -940,7 +940,7 @@ namespace Bravara
         private System.Windows.Forms.ListBox listFa;
         private System.Windows.Forms.ListBox listEn;
         private System.Windows.Forms.Button button1;
-        internal ChekadTextbox.TextboxX_chekadAll TId;
+        internal fensaro.TextboxX_chekadAll TId;
         internal Janus.Windows.Ribbon.OfficeFormAdorner OfficeFormAdorner1;
     }
 }

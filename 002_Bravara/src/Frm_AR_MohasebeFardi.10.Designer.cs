@@ -142,10 +142,10 @@ namespace Bravara
             this.TSharh4.Location = new System.Drawing.Point(11, 325);
             this.TSharh4.MaxLength = 150;
             this.TSharh4.Name = "TSharh4";
-            this.TSharh4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharh4.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharh4.Size = new System.Drawing.Size(878, 20);
             this.TSharh4.TabIndex = 34;
-            this.TSharh4.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TSharh4.TypeAll = fensaro.TypeAll.String;
             this.TSharh4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX107
@@ -190,10 +190,10 @@ namespace Bravara
             this.TDate4.Location = new System.Drawing.Point(158, 39);
             this.TDate4.MaxLength = 10;
             this.TDate4.Name = "TDate4";
-            this.TDate4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TDate4.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TDate4.Size = new System.Drawing.Size(99, 20);
             this.TDate4.TabIndex = 4;
-            this.TDate4.TypeAll = FensaroTextbox.TypeAll.ShamsiDate;
+            this.TDate4.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDate4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX112
@@ -216,11 +216,11 @@ namespace Bravara
             this.TShSabti2.Location = new System.Drawing.Point(478, 13);
             this.TShSabti2.MaxLength = 150;
             this.TShSabti2.Name = "TShSabti2";
-            this.TShSabti2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TShSabti2.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TShSabti2.ReadOnly = true;
             this.TShSabti2.Size = new System.Drawing.Size(402, 20);
             this.TShSabti2.TabIndex = 1;
-            this.TShSabti2.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TShSabti2.TypeAll = fensaro.TypeAll.String;
             this.TShSabti2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti2.WatermarkText = "انتخاب با F1";
             this.TShSabti2.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TShSabti2_KeyDown);
@@ -234,11 +234,11 @@ namespace Bravara
             this.TId4.Location = new System.Drawing.Point(301, 194);
             this.TId4.MaxLength = 9;
             this.TId4.Name = "TId4";
-            this.TId4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TId4.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TId4.ShortcutsEnabled = false;
             this.TId4.Size = new System.Drawing.Size(30, 20);
             this.TId4.TabIndex = 0;
-            this.TId4.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TId4.TypeAll = fensaro.TypeAll.Int;
             this.TId4.Visible = false;
             this.TId4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId4.TextChanged += new System.EventHandler(this.TId4_TextChanged);
@@ -499,10 +499,10 @@ namespace Bravara
             this.TMT5.Location = new System.Drawing.Point(354, 121);
             this.TMT5.MaxLength = 15;
             this.TMT5.Name = "TMT5";
-            this.TMT5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMT5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMT5.Size = new System.Drawing.Size(105, 20);
             this.TMT5.TabIndex = 14;
-            this.TMT5.TypeAll = FensaroTextbox.TypeAll.decimalDigit;
+            this.TMT5.TypeAll = fensaro.TypeAll.decimalDigit;
             this.TMT5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT5.WatermarkText = "مبلغ";
             // 
@@ -515,10 +515,10 @@ namespace Bravara
             this.TAvarezKarshenasi5.Location = new System.Drawing.Point(64, 94);
             this.TAvarezKarshenasi5.MaxLength = 15;
             this.TAvarezKarshenasi5.Name = "TAvarezKarshenasi5";
-            this.TAvarezKarshenasi5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TAvarezKarshenasi5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TAvarezKarshenasi5.Size = new System.Drawing.Size(184, 20);
             this.TAvarezKarshenasi5.TabIndex = 10;
-            this.TAvarezKarshenasi5.TypeAll = FensaroTextbox.TypeAll.decimalDigit;
+            this.TAvarezKarshenasi5.TypeAll = fensaro.TypeAll.decimalDigit;
             this.TAvarezKarshenasi5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezKarshenasi5.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezKarshenasi5_KeyUp);
             // 
@@ -542,10 +542,10 @@ namespace Bravara
             this.MohatPay5.Location = new System.Drawing.Point(64, 38);
             this.MohatPay5.MaxLength = 10;
             this.MohatPay5.Name = "MohatPay5";
-            this.MohatPay5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.MohatPay5.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.MohatPay5.Size = new System.Drawing.Size(72, 20);
             this.MohatPay5.TabIndex = 6;
-            this.MohatPay5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.MohatPay5.TypeAll = fensaro.TypeAll.NORMAL;
             this.MohatPay5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX116
@@ -568,11 +568,11 @@ namespace Bravara
             this.TNameShakhash5.Location = new System.Drawing.Point(64, 12);
             this.TNameShakhash5.MaxLength = 150;
             this.TNameShakhash5.Name = "TNameShakhash5";
-            this.TNameShakhash5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TNameShakhash5.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TNameShakhash5.ReadOnly = true;
             this.TNameShakhash5.Size = new System.Drawing.Size(219, 20);
             this.TNameShakhash5.TabIndex = 2;
-            this.TNameShakhash5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TNameShakhash5.TypeAll = fensaro.TypeAll.NORMAL;
             this.TNameShakhash5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash5.WatermarkText = "انتخاب با F1";
             // 
@@ -585,10 +585,10 @@ namespace Bravara
             this.TZirBana.Location = new System.Drawing.Point(742, 38);
             this.TZirBana.MaxLength = 9;
             this.TZirBana.Name = "TZirBana";
-            this.TZirBana.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TZirBana.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TZirBana.Size = new System.Drawing.Size(105, 20);
             this.TZirBana.TabIndex = 3;
-            this.TZirBana.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TZirBana.TypeAll = fensaro.TypeAll.NORMAL;
             this.TZirBana.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TZirBana.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZirBana_KeyPress);
             // 
@@ -613,10 +613,10 @@ namespace Bravara
             this.TDT5.Location = new System.Drawing.Point(458, 121);
             this.TDT5.MaxLength = 5;
             this.TDT5.Name = "TDT5";
-            this.TDT5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDT5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDT5.Size = new System.Drawing.Size(42, 20);
             this.TDT5.TabIndex = 13;
-            this.TDT5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TDT5.TypeAll = fensaro.TypeAll.NORMAL;
             this.TDT5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT5.WatermarkText = "درصد";
             // 
@@ -641,10 +641,10 @@ namespace Bravara
             this.TMabkol5.Location = new System.Drawing.Point(64, 120);
             this.TMabkol5.MaxLength = 15;
             this.TMabkol5.Name = "TMabkol5";
-            this.TMabkol5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabkol5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabkol5.Size = new System.Drawing.Size(184, 20);
             this.TMabkol5.TabIndex = 15;
-            this.TMabkol5.TypeAll = FensaroTextbox.TypeAll.decimalDigit;
+            this.TMabkol5.TypeAll = fensaro.TypeAll.decimalDigit;
             this.TMabkol5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX119
@@ -692,10 +692,10 @@ namespace Bravara
             this.TMabAvarez5.Location = new System.Drawing.Point(742, 120);
             this.TMabAvarez5.MaxLength = 15;
             this.TMabAvarez5.Name = "TMabAvarez5";
-            this.TMabAvarez5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabAvarez5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabAvarez5.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez5.TabIndex = 11;
-            this.TMabAvarez5.TypeAll = FensaroTextbox.TypeAll.decimalDigit;
+            this.TMabAvarez5.TypeAll = fensaro.TypeAll.decimalDigit;
             this.TMabAvarez5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSumAvarez5
@@ -707,10 +707,10 @@ namespace Bravara
             this.TSumAvarez5.Location = new System.Drawing.Point(742, 94);
             this.TSumAvarez5.MaxLength = 15;
             this.TSumAvarez5.Name = "TSumAvarez5";
-            this.TSumAvarez5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSumAvarez5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSumAvarez5.Size = new System.Drawing.Size(105, 20);
             this.TSumAvarez5.TabIndex = 9;
-            this.TSumAvarez5.TypeAll = FensaroTextbox.TypeAll.decimalDigit;
+            this.TSumAvarez5.TypeAll = fensaro.TypeAll.decimalDigit;
             this.TSumAvarez5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSumAvarez5.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezKarshenasi5_KeyUp);
             // 
@@ -745,10 +745,10 @@ namespace Bravara
             this.TSharh5.Location = new System.Drawing.Point(64, 146);
             this.TSharh5.MaxLength = 150;
             this.TSharh5.Name = "TSharh5";
-            this.TSharh5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharh5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharh5.Size = new System.Drawing.Size(783, 20);
             this.TSharh5.TabIndex = 16;
-            this.TSharh5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TSharh5.TypeAll = fensaro.TypeAll.NORMAL;
             this.TSharh5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX123
@@ -782,10 +782,10 @@ namespace Bravara
             this.TDate5.Location = new System.Drawing.Point(211, 38);
             this.TDate5.MaxLength = 10;
             this.TDate5.Name = "TDate5";
-            this.TDate5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TDate5.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TDate5.Size = new System.Drawing.Size(72, 20);
             this.TDate5.TabIndex = 5;
-            this.TDate5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TDate5.TypeAll = fensaro.TypeAll.NORMAL;
             this.TDate5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX125
@@ -808,11 +808,11 @@ namespace Bravara
             this.TShSabti5.Location = new System.Drawing.Point(455, 12);
             this.TShSabti5.MaxLength = 150;
             this.TShSabti5.Name = "TShSabti5";
-            this.TShSabti5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TShSabti5.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TShSabti5.ReadOnly = true;
             this.TShSabti5.Size = new System.Drawing.Size(392, 20);
             this.TShSabti5.TabIndex = 1;
-            this.TShSabti5.TypeAll = FensaroTextbox.TypeAll.Normal;
+            this.TShSabti5.TypeAll = fensaro.TypeAll.NORMAL;
             this.TShSabti5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti5.WatermarkText = "انتخاب با F1";
             // 
@@ -825,11 +825,11 @@ namespace Bravara
             this.TId5.Location = new System.Drawing.Point(11, 39);
             this.TId5.MaxLength = 9;
             this.TId5.Name = "TId5";
-            this.TId5.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TId5.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TId5.ShortcutsEnabled = false;
             this.TId5.Size = new System.Drawing.Size(30, 20);
             this.TId5.TabIndex = 0;
-            this.TId5.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TId5.TypeAll = fensaro.TypeAll.Int;
             this.TId5.Visible = false;
             this.TId5.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId5.TextChanged += new System.EventHandler(this.TId5_TextChanged);

@@ -11,10 +11,10 @@ namespace Bravara
             // TMT18
             //
             this.TMT18.Name = "TMT18";
-            this.TMT18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMT18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMT18.Size = new System.Drawing.Size(105, 20);
             this.TMT18.TabIndex = 13;
-            this.TMT18.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMT18.TypeAll = fensaro.TypeAll.Int;
             this.TMT18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT18.WatermarkText = "مبلغ";
             //
@@ -28,10 +28,10 @@ namespace Bravara
             this.TDT18.Location = new System.Drawing.Point(469, 114);
             this.TDT18.MaxLength = 5;
             this.TDT18.Name = "TDT18";
-            this.TDT18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TDT18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TDT18.Size = new System.Drawing.Size(42, 20);
             this.TDT18.TabIndex = 12;
-            this.TDT18.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDT18.TypeAll = fensaro.TypeAll.Text;
             this.TDT18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT18.WatermarkText = "درصد";
             //
@@ -55,10 +55,10 @@ namespace Bravara
             this.TMabkol18.Location = new System.Drawing.Point(84, 114);
             this.TMabkol18.MaxLength = 15;
             this.TMabkol18.Name = "TMabkol18";
-            this.TMabkol18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabkol18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabkol18.Size = new System.Drawing.Size(181, 20);
             this.TMabkol18.TabIndex = 10;
-            this.TMabkol18.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMabkol18.TypeAll = fensaro.TypeAll.Int;
             this.TMabkol18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // labelX278
@@ -81,10 +81,10 @@ namespace Bravara
             this.TMabAvarez18.Location = new System.Drawing.Point(775, 114);
             this.TMabAvarez18.MaxLength = 15;
             this.TMabAvarez18.Name = "TMabAvarez18";
-            this.TMabAvarez18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabAvarez18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabAvarez18.Size = new System.Drawing.Size(110, 20);
             this.TMabAvarez18.TabIndex = 10;
-            this.TMabAvarez18.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMabAvarez18.TypeAll = fensaro.TypeAll.Int;
             this.TMabAvarez18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez18.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez18_KeyUp);
             //
@@ -119,10 +119,10 @@ namespace Bravara
             this.TSharh18.Location = new System.Drawing.Point(84, 140);
             this.TSharh18.MaxLength = 150;
             this.TSharh18.Name = "TSharh18";
-            this.TSharh18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TSharh18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TSharh18.Size = new System.Drawing.Size(801, 20);
             this.TSharh18.TabIndex = 14;
-            this.TSharh18.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharh18.TypeAll = fensaro.TypeAll.Text;
             this.TSharh18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // labelX281
@@ -145,10 +145,10 @@ namespace Bravara
             this.MohatPay18.Location = new System.Drawing.Point(580, 62);
             this.MohatPay18.MaxLength = 10;
             this.MohatPay18.Name = "MohatPay18";
-            this.MohatPay18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.MohatPay18.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.MohatPay18.Size = new System.Drawing.Size(106, 20);
             this.MohatPay18.TabIndex = 4;
-            this.MohatPay18.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay18.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // ChSaken18
@@ -173,10 +173,10 @@ namespace Bravara
             this.TDate18.Location = new System.Drawing.Point(775, 62);
             this.TDate18.MaxLength = 10;
             this.TDate18.Name = "TDate18";
-            this.TDate18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Requird;
+            this.TDate18.NoeEjbariAll = fensaro.NoeEjbariAll.Requird;
             this.TDate18.Size = new System.Drawing.Size(110, 20);
             this.TDate18.TabIndex = 3;
-            this.TDate18.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate18.TypeAll = fensaro.TypeAll.Date;
             this.TDate18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // BtnDel18
@@ -388,10 +388,10 @@ namespace Bravara
             this.TTon.Location = new System.Drawing.Point(280, 53);
             this.TTon.MaxLength = 5;
             this.TTon.Name = "TTon";
-            this.TTon.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Requird;
+            this.TTon.NoeEjbariAll = fensaro.NoeEjbariAll.Requird;
             this.TTon.Size = new System.Drawing.Size(92, 20);
             this.TTon.TabIndex = 5;
-            this.TTon.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TTon.TypeAll = fensaro.TypeAll.number;
             this.TTon.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // labelX267
@@ -482,10 +482,10 @@ namespace Bravara
             this.TMT16.Location = new System.Drawing.Point(359, 106);
             this.TMT16.MaxLength = 15;
             this.TMT16.Name = "TMT16";
-            this.TMT16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMT16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMT16.Size = new System.Drawing.Size(98, 20);
             this.TMT16.TabIndex = 11;
-            this.TMT16.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMT16.TypeAll = fensaro.TypeAll.Int;
             this.TMT16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT16.WatermarkText = "مبلغ";
             //
@@ -499,10 +499,10 @@ namespace Bravara
             this.TDT16.Location = new System.Drawing.Point(456, 106);
             this.TDT16.MaxLength = 5;
             this.TDT16.Name = "TDT16";
-            this.TDT16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TDT16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TDT16.Size = new System.Drawing.Size(42, 20);
             this.TDT16.TabIndex = 10;
-            this.TDT16.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDT16.TypeAll = fensaro.TypeAll.Text;
             this.TDT16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT16.WatermarkText = "درصد";
             //
@@ -527,10 +527,10 @@ namespace Bravara
             this.TMabkol16.Location = new System.Drawing.Point(78, 105);
             this.TMabkol16.MaxLength = 150;
             this.TMabkol16.Name = "TMabkol16";
-            this.TMabkol16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabkol16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabkol16.Size = new System.Drawing.Size(185, 20);
             this.TMabkol16.TabIndex = 610;
-            this.TMabkol16.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMabkol16.TypeAll = fensaro.TypeAll.Int;
             this.TMabkol16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // labelX255
@@ -553,10 +553,10 @@ namespace Bravara
             this.TMabAvarez16.Location = new System.Drawing.Point(756, 105);
             this.TMabAvarez16.MaxLength = 15;
             this.TMabAvarez16.Name = "TMabAvarez16";
-            this.TMabAvarez16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabAvarez16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabAvarez16.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez16.TabIndex = 8;
-            this.TMabAvarez16.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TMabAvarez16.TypeAll = fensaro.TypeAll.Int;
             this.TMabAvarez16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez16.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez16_KeyUp);
             //
@@ -591,10 +591,10 @@ namespace Bravara
             this.TSharh16.Location = new System.Drawing.Point(78, 131);
             this.TSharh16.MaxLength = 150;
             this.TSharh16.Name = "TSharh16";
-            this.TSharh16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TSharh16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TSharh16.Size = new System.Drawing.Size(783, 20);
             this.TSharh16.TabIndex = 12;
-            this.TSharh16.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharh16.TypeAll = fensaro.TypeAll.Text;
             this.TSharh16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // labelX266
@@ -617,10 +617,10 @@ namespace Bravara
             this.MohatPay16.Location = new System.Drawing.Point(78, 27);
             this.MohatPay16.MaxLength = 10;
             this.MohatPay16.Name = "MohatPay16";
-            this.MohatPay16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.MohatPay16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.MohatPay16.Size = new System.Drawing.Size(92, 20);
             this.MohatPay16.TabIndex = 3;
-            this.MohatPay16.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.MohatPay16.TypeAll = fensaro.TypeAll.Text;
             this.MohatPay16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // TNameShakhash16
@@ -632,11 +632,11 @@ namespace Bravara
             this.TNameShakhash16.Location = new System.Drawing.Point(548, 27);
             this.TNameShakhash16.MaxLength = 150;
             this.TNameShakhash16.Name = "TNameShakhash16";
-            this.TNameShakhash16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Requird;
+            this.TNameShakhash16.NoeEjbariAll = fensaro.NoeEjbariAll.Requird;
             this.TNameShakhash16.ReadOnly = true;
             this.TNameShakhash16.Size = new System.Drawing.Size(313, 20);
             this.TNameShakhash16.TabIndex = 1;
-            this.TNameShakhash16.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TNameShakhash16.TypeAll = fensaro.TypeAll.Text;
             this.TNameShakhash16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash16.WatermarkText = "انتخاب با F1";
             //
@@ -662,10 +662,10 @@ namespace Bravara
             this.TDate16.Location = new System.Drawing.Point(280, 27);
             this.TDate16.MaxLength = 10;
             this.TDate16.Name = "TDate16";
-            this.TDate16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Requird;
+            this.TDate16.NoeEjbariAll = fensaro.NoeEjbariAll.Requird;
             this.TDate16.Size = new System.Drawing.Size(92, 20);
             this.TDate16.TabIndex = 2;
-            this.TDate16.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate16.TypeAll = fensaro.TypeAll.Date;
             this.TDate16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             //
             // TId16
@@ -677,11 +677,11 @@ namespace Bravara
             this.TId16.Location = new System.Drawing.Point(11, 39);
             this.TId16.MaxLength = 9;
             this.TId16.Name = "TId16";
-            this.TId16.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TId16.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TId16.ShortcutsEnabled = false;
             this.TId16.Size = new System.Drawing.Size(30, 20);
             this.TId16.TabIndex = 0;
-            this.TId16.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId16.TypeAll = fensaro.TypeAll.number;
             this.TId16.Visible = false;
             this.TId16.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId16.TextChanged += new System.EventHandler(this.TId16_TextChanged);

@@ -1,7 +1,7 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using System.Collections.Generic;
 using DevComponents.DotNetBar;
 using ZXing;

@@ -1,4 +1,4 @@
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using System;
 using System.Data.OleDb;

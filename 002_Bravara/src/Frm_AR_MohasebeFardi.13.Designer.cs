@@ -6,7 +6,7 @@ using System.Data;
 using System.ComponentModel;
 using System.Data.SqlClient;
 using System.Drawing;
-using ChekadTextbox;
+using fensaro;
 using Janus.Windows.GridEX;
 using Janus.Windows.GridEX.EditControls;
 using System.Drawing.Drawing2D;
@@ -22,7 +22,7 @@ namespace Bravara
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(Frm_AR_MohasebeFardi));
             Janus.Windows.GridEX.GridEXLayout Dg14_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             this.TZekhamath.TabIndex = 7;
-            this.TZekhamath.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TZekhamath.TypeAll = fensaro.TypeAll.String;
             this.TZekhamath.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TZekhamath.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZekhamath_KeyPress);
             this.TZekhamath.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TTolh_KeyUp);
@@ -58,10 +58,10 @@ namespace Bravara
             this.TArzh.Location = new System.Drawing.Point(533, 32);
             this.TArzh.MaxLength = 9;
             this.TArzh.Name = "TArzh";
-            this.TArzh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TArzh.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TArzh.Size = new System.Drawing.Size(105, 20);
             this.TArzh.TabIndex = 4;
-            this.TArzh.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TArzh.TypeAll = fensaro.TypeAll.String;
             this.TArzh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TArzh.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TArzh_KeyPress);
             this.TArzh.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TTolh_KeyUp);
@@ -86,10 +86,10 @@ namespace Bravara
             this.TTolh.Location = new System.Drawing.Point(762, 32);
             this.TTolh.MaxLength = 9;
             this.TTolh.Name = "TTolh";
-            this.TTolh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TTolh.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TTolh.Size = new System.Drawing.Size(111, 20);
             this.TTolh.TabIndex = 3;
-            this.TTolh.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TTolh.TypeAll = fensaro.TypeAll.String;
             this.TTolh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TTolh.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TTolh_KeyPress);
             this.TTolh.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TTolh_KeyUp);
@@ -137,10 +137,10 @@ namespace Bravara
             this.TMT14.Location = new System.Drawing.Point(349, 137);
             this.TMT14.MaxLength = 15;
             this.TMT14.Name = "TMT14";
-            this.TMT14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMT14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMT14.Size = new System.Drawing.Size(105, 20);
             this.TMT14.TabIndex = 19;
-            this.TMT14.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMT14.TypeAll = fensaro.TypeAll.Rial;
             this.TMT14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT14.WatermarkText = "مبلغ";
             // 
@@ -154,10 +154,10 @@ namespace Bravara
             this.TDT14.Location = new System.Drawing.Point(453, 137);
             this.TDT14.MaxLength = 5;
             this.TDT14.Name = "TDT14";
-            this.TDT14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TDT14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TDT14.Size = new System.Drawing.Size(42, 20);
             this.TDT14.TabIndex = 18;
-            this.TDT14.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TDT14.TypeAll = fensaro.TypeAll.String;
             this.TDT14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT14.WatermarkText = "درصد";
             // 
@@ -182,10 +182,10 @@ namespace Bravara
             this.TMabkol14.Location = new System.Drawing.Point(65, 137);
             this.TMabkol14.MaxLength = 15;
             this.TMabkol14.Name = "TMabkol14";
-            this.TMabkol14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabkol14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabkol14.Size = new System.Drawing.Size(184, 20);
             this.TMabkol14.TabIndex = 0;
-            this.TMabkol14.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabkol14.TypeAll = fensaro.TypeAll.Rial;
             this.TMabkol14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX238
@@ -208,10 +208,10 @@ namespace Bravara
             this.TMabAvarez14.Location = new System.Drawing.Point(743, 137);
             this.TMabAvarez14.MaxLength = 16;
             this.TMabAvarez14.Name = "TMabAvarez14";
-            this.TMabAvarez14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabAvarez14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabAvarez14.Size = new System.Drawing.Size(130, 20);
             this.TMabAvarez14.TabIndex = 16;
-            this.TMabAvarez14.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabAvarez14.TypeAll = fensaro.TypeAll.Rial;
             this.TMabAvarez14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez14.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez14_KeyUp);
             // 
@@ -246,10 +246,10 @@ namespace Bravara
             this.TSharh14.Location = new System.Drawing.Point(65, 162);
             this.TSharh14.MaxLength = 150;
             this.TSharh14.Name = "TSharh14";
-            this.TSharh14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TSharh14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TSharh14.Size = new System.Drawing.Size(808, 20);
             this.TSharh14.TabIndex = 20;
-            this.TSharh14.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TSharh14.TypeAll = fensaro.TypeAll.String;
             this.TSharh14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX241
@@ -272,11 +272,11 @@ namespace Bravara
             this.TNameShakhash14.Location = new System.Drawing.Point(65, 6);
             this.TNameShakhash14.MaxLength = 150;
             this.TNameShakhash14.Name = "TNameShakhash14";
-            this.TNameShakhash14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TNameShakhash14.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TNameShakhash14.ReadOnly = true;
             this.TNameShakhash14.Size = new System.Drawing.Size(313, 20);
             this.TNameShakhash14.TabIndex = 2;
-            this.TNameShakhash14.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TNameShakhash14.TypeAll = fensaro.TypeAll.String;
             this.TNameShakhash14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash14.WatermarkText = "انتخاب با F1";
             // 
@@ -302,10 +302,10 @@ namespace Bravara
             this.TDate14.Location = new System.Drawing.Point(280, 32);
             this.TDate14.MaxLength = 10;
             this.TDate14.Name = "TDate14";
-            this.TDate14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TDate14.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TDate14.Size = new System.Drawing.Size(98, 20);
             this.TDate14.TabIndex = 5;
-            this.TDate14.TypeAll = ChekadTextbox.TypeAll.PersianDate;
+            this.TDate14.TypeAll = fensaro.TypeAll.PersianDate;
             this.TDate14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TId14
@@ -317,11 +317,11 @@ namespace Bravara
             this.TId14.Location = new System.Drawing.Point(38, 46);
             this.TId14.MaxLength = 9;
             this.TId14.Name = "TId14";
-            this.TId14.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TId14.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TId14.ShortcutsEnabled = false;
             this.TId14.Size = new System.Drawing.Size(30, 20);
             this.TId14.TabIndex = 0;
-            this.TId14.TypeAll = ChekadTextbox.TypeAll.Int;
+            this.TId14.TypeAll = fensaro.TypeAll.Int;
             this.TId14.Visible = false;
             this.TId14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId14.TextChanged += new System.EventHandler(this.TId14_TextChanged);
@@ -582,10 +582,10 @@ namespace Bravara
             this.TMabkol15.Location = new System.Drawing.Point(82, 94);
             this.TMabkol15.MaxLength = 15;
             this.TMabkol15.Name = "TMabkol15";
-            this.TMabkol15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabkol15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabkol15.Size = new System.Drawing.Size(124, 20);
             this.TMabkol15.TabIndex = 0;
-            this.TMabkol15.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabkol15.TypeAll = fensaro.TypeAll.Rial;
             this.TMabkol15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX248
@@ -609,10 +609,10 @@ namespace Bravara
             this.TMabkolN15.Location = new System.Drawing.Point(548, 117);
             this.TMabkolN15.MaxLength = 15;
             this.TMabkolN15.Name = "TMabkolN15";
-            this.TMabkolN15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabkolN15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabkolN15.Size = new System.Drawing.Size(132, 20);
             this.TMabkolN15.TabIndex = 704;
-            this.TMabkolN15.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabkolN15.TypeAll = fensaro.TypeAll.Rial;
             this.TMabkolN15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // MohatPay15
@@ -624,10 +624,10 @@ namespace Bravara
             this.MohatPay15.Location = new System.Drawing.Point(81, 14);
             this.MohatPay15.MaxLength = 10;
             this.MohatPay15.Name = "MohatPay15";
-            this.MohatPay15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.MohatPay15.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.MohatPay15.Size = new System.Drawing.Size(124, 20);
             this.MohatPay15.TabIndex = 3;
-            this.MohatPay15.TypeAll = ChekadTextbox.TypeAll.PersianDate;
+            this.MohatPay15.TypeAll = fensaro.TypeAll.PersianDate;
             this.MohatPay15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSaatKarkard
@@ -639,10 +639,10 @@ namespace Bravara
             this.TSaatKarkard.Location = new System.Drawing.Point(310, 41);
             this.TSaatKarkard.MaxLength = 10;
             this.TSaatKarkard.Name = "TSaatKarkard";
-            this.TSaatKarkard.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TSaatKarkard.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TSaatKarkard.Size = new System.Drawing.Size(124, 20);
             this.TSaatKarkard.TabIndex = 5;
-            this.TSaatKarkard.TypeAll = ChekadTextbox.TypeAll.Int;
+            this.TSaatKarkard.TypeAll = fensaro.TypeAll.Int;
             this.TSaatKarkard.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX153
@@ -666,10 +666,10 @@ namespace Bravara
             this.TNameM.Location = new System.Drawing.Point(547, 40);
             this.TNameM.MaxLength = 150;
             this.TNameM.Name = "TNameM";
-            this.TNameM.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TNameM.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TNameM.Size = new System.Drawing.Size(243, 20);
             this.TNameM.TabIndex = 700;
-            this.TNameM.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TNameM.TypeAll = fensaro.TypeAll.String;
             this.TNameM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNoeM
@@ -681,11 +681,11 @@ namespace Bravara
             this.TNoeM.Location = new System.Drawing.Point(789, 40);
             this.TNoeM.MaxLength = 150;
             this.TNoeM.Name = "TNoeM";
-            this.TNoeM.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TNoeM.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TNoeM.ReadOnly = true;
             this.TNoeM.Size = new System.Drawing.Size(71, 20);
             this.TNoeM.TabIndex = 4;
-            this.TNoeM.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TNoeM.TypeAll = fensaro.TypeAll.String;
             this.TNoeM.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNoeM.WatermarkText = "انتخاب با F1";
             this.TNoeM.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNoeM_KeyDown);
@@ -733,10 +733,10 @@ namespace Bravara
             this.TMT15.Location = new System.Drawing.Point(311, 96);
             this.TMT15.MaxLength = 15;
             this.TMT15.Name = "TMT15";
-            this.TMT15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMT15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMT15.Size = new System.Drawing.Size(98, 20);
             this.TMT15.TabIndex = 11;
-            this.TMT15.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMT15.TypeAll = fensaro.TypeAll.Rial;
             this.TMT15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT15.WatermarkText = "مبلغ";
             // 
@@ -750,10 +750,10 @@ namespace Bravara
             this.TDT15.Location = new System.Drawing.Point(408, 96);
             this.TDT15.MaxLength = 5;
             this.TDT15.Name = "TDT15";
-            this.TDT15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TDT15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TDT15.Size = new System.Drawing.Size(42, 20);
             this.TDT15.TabIndex = 10;
-            this.TDT15.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TDT15.TypeAll = fensaro.TypeAll.String;
             this.TDT15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT15.WatermarkText = "درصد";
             // 
@@ -777,10 +777,10 @@ namespace Bravara
             this.TMabArzesh15.Location = new System.Drawing.Point(754, 117);
             this.TMabArzesh15.MaxLength = 15;
             this.TMabArzesh15.Name = "TMabArzesh15";
-            this.TMabArzesh15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabArzesh15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabArzesh15.Size = new System.Drawing.Size(105, 20);
             this.TMabArzesh15.TabIndex = 12;
-            this.TMabArzesh15.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabArzesh15.TypeAll = fensaro.TypeAll.Rial;
             this.TMabArzesh15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX158
@@ -803,10 +803,10 @@ namespace Bravara
             this.TMabAvarez15.Location = new System.Drawing.Point(754, 92);
             this.TMabAvarez15.MaxLength = 15;
             this.TMabAvarez15.Name = "TMabAvarez15";
-            this.TMabAvarez15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TMabAvarez15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TMabAvarez15.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez15.TabIndex = 8;
-            this.TMabAvarez15.TypeAll = ChekadTextbox.TypeAll.Rial;
+            this.TMabAvarez15.TypeAll = fensaro.TypeAll.Rial;
             this.TMabAvarez15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez15.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez15_KeyUp);
             // 
@@ -841,10 +841,10 @@ namespace Bravara
             this.TSharh15.Location = new System.Drawing.Point(82, 144);
             this.TSharh15.MaxLength = 150;
             this.TSharh15.Name = "TSharh15";
-            this.TSharh15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.No;
+            this.TSharh15.NoeEjbariAll = fensaro.NoeEjbariAll.NO;
             this.TSharh15.Size = new System.Drawing.Size(778, 20);
             this.TSharh15.TabIndex = 13;
-            this.TSharh15.TypeAll = ChekadTextbox.TypeAll.String;
+            this.TSharh15.TypeAll = fensaro.TypeAll.String;
             this.TSharh15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX161
@@ -867,7 +867,7 @@ namespace Bravara
             this.TNameShakhash15.Location = new System.Drawing.Point(547, 14);
             this.TNameShakhash15.MaxLength = 150;
             this.TNameShakhash15.Name = "TNameShakhash15";
-            this.TNameShakhash15.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Yes;
+            this.TNameShakhash15.NoeEjbariAll = fensaro.NoeEjbariAll.Yes;
             this.TNameShakhash15.ReadOnly = true;
         }
     }

@@ -12,7 +12,7 @@ namespace Bravara
             // 
             this.TNameShakhash15.Size = new System.Drawing.Size(313, 20);
             this.TNameShakhash15.TabIndex = 1;
-            this.TNameShakhash15.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TNameShakhash15.TypeAll = fensaro.TypeAll.Standard;
             this.TNameShakhash15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash15.WatermarkText = "انتخاب با F1";
             // 
@@ -41,10 +41,10 @@ namespace Bravara
             this.TDate15.Location = new System.Drawing.Point(310, 14);
             this.TDate15.MaxLength = 10;
             this.TDate15.Name = "TDate15";
-            this.TDate15.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDate15.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDate15.Size = new System.Drawing.Size(124, 20);
             this.TDate15.TabIndex = 2;
-            this.TDate15.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate15.TypeAll = fensaro.TypeAll.Date;
             this.TDate15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TId15
@@ -59,11 +59,11 @@ namespace Bravara
             this.TId15.Location = new System.Drawing.Point(11, 39);
             this.TId15.MaxLength = 9;
             this.TId15.Name = "TId15";
-            this.TId15.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TId15.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TId15.ShortcutsEnabled = false;
             this.TId15.Size = new System.Drawing.Size(30, 20);
             this.TId15.TabIndex = 0;
-            this.TId15.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId15.TypeAll = fensaro.TypeAll.number;
             this.TId15.Visible = false;
             this.TId15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId15.TextChanged += new System.EventHandler(this.TId15_TextChanged);
@@ -386,11 +386,11 @@ namespace Bravara
             this.TShSabti13.Location = new System.Drawing.Point(525, 6);
             this.TShSabti13.MaxLength = 150;
             this.TShSabti13.Name = "TShSabti13";
-            this.TShSabti13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TShSabti13.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TShSabti13.ReadOnly = true;
             this.TShSabti13.Size = new System.Drawing.Size(322, 20);
             this.TShSabti13.TabIndex = 1;
-            this.TShSabti13.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TShSabti13.TypeAll = fensaro.TypeAll.Standard;
             this.TShSabti13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti13.WatermarkText = "انتخاب با F1";
             // 
@@ -406,11 +406,11 @@ namespace Bravara
             this.TNS.Location = new System.Drawing.Point(525, 58);
             this.TNS.MaxLength = 150;
             this.TNS.Name = "TNS";
-            this.TNS.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNS.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNS.ReadOnly = true;
             this.TNS.Size = new System.Drawing.Size(322, 20);
             this.TNS.TabIndex = 4;
-            this.TNS.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TNS.TypeAll = fensaro.TypeAll.Standard;
             this.TNS.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNS.WatermarkText = "انتخاب با F1";
             this.TNS.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNS_KeyDown);
@@ -494,10 +494,10 @@ namespace Bravara
             this.TMasAyan.Location = new System.Drawing.Point(525, 83);
             this.TMasAyan.MaxLength = 9;
             this.TMasAyan.Name = "TMasAyan";
-            this.TMasAyan.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TMasAyan.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMasAyan.Size = new System.Drawing.Size(105, 20);
             this.TMasAyan.TabIndex = 8;
-            this.TMasAyan.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TMasAyan.TypeAll = fensaro.TypeAll.Standard;
             this.TMasAyan.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasAyan.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasAyan_KeyPress);
             // 
@@ -524,10 +524,10 @@ namespace Bravara
             this.TMArse.Location = new System.Drawing.Point(742, 83);
             this.TMArse.MaxLength = 9;
             this.TMArse.Name = "TMArse";
-            this.TMArse.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TMArse.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMArse.Size = new System.Drawing.Size(105, 20);
             this.TMArse.TabIndex = 7;
-            this.TMArse.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TMArse.TypeAll = fensaro.TypeAll.Standard;
             this.TMArse.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMArse.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMArse_KeyPress);
             // 
@@ -577,10 +577,10 @@ namespace Bravara
             this.TMT13.Location = new System.Drawing.Point(353, 135);
             this.TMT13.MaxLength = 15;
             this.TMT13.Name = "TMT13";
-            this.TMT13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TMT13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TMT13.Size = new System.Drawing.Size(105, 20);
             this.TMT13.TabIndex = 12;
-            this.TMT13.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMT13.TypeAll = fensaro.TypeAll.Price;
             this.TMT13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT13.WatermarkText = "مبلغ";
             // 
@@ -597,10 +597,10 @@ namespace Bravara
             this.TDT13.Location = new System.Drawing.Point(457, 135);
             this.TDT13.MaxLength = 5;
             this.TDT13.Name = "TDT13";
-            this.TDT13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TDT13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TDT13.Size = new System.Drawing.Size(42, 20);
             this.TDT13.TabIndex = 11;
-            this.TDT13.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TDT13.TypeAll = fensaro.TypeAll.Standard;
             this.TDT13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT13.WatermarkText = "درصد";
             // 
@@ -628,10 +628,10 @@ namespace Bravara
             this.TMabkol13.Location = new System.Drawing.Point(64, 136);
             this.TMabkol13.MaxLength = 15;
             this.TMabkol13.Name = "TMabkol13";
-            this.TMabkol13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TMabkol13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TMabkol13.Size = new System.Drawing.Size(185, 20);
             this.TMabkol13.TabIndex = 0;
-            this.TMabkol13.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMabkol13.TypeAll = fensaro.TypeAll.Price;
             this.TMabkol13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX223
@@ -657,10 +657,10 @@ namespace Bravara
             this.TMabAvarez13.Location = new System.Drawing.Point(742, 136);
             this.TMabAvarez13.MaxLength = 15;
             this.TMabAvarez13.Name = "TMabAvarez13";
-            this.TMabAvarez13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TMabAvarez13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TMabAvarez13.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez13.TabIndex = 9;
-            this.TMabAvarez13.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMabAvarez13.TypeAll = fensaro.TypeAll.Price;
             this.TMabAvarez13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez13.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez13_KeyUp);
             // 
@@ -698,10 +698,10 @@ namespace Bravara
             this.TSharh13.Location = new System.Drawing.Point(64, 162);
             this.TSharh13.MaxLength = 150;
             this.TSharh13.Name = "TSharh13";
-            this.TSharh13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TSharh13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TSharh13.Size = new System.Drawing.Size(783, 20);
             this.TSharh13.TabIndex = 13;
-            this.TSharh13.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TSharh13.TypeAll = fensaro.TypeAll.Standard;
             this.TSharh13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX226
@@ -727,10 +727,10 @@ namespace Bravara
             this.MohatPay13.Location = new System.Drawing.Point(66, 83);
             this.MohatPay13.MaxLength = 10;
             this.MohatPay13.Name = "MohatPay13";
-            this.MohatPay13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.MohatPay13.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.MohatPay13.Size = new System.Drawing.Size(114, 20);
             this.MohatPay13.TabIndex = 6;
-            this.MohatPay13.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay13.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNameShakhash13
@@ -745,11 +745,11 @@ namespace Bravara
             this.TNameShakhash13.Location = new System.Drawing.Point(67, 6);
             this.TNameShakhash13.MaxLength = 150;
             this.TNameShakhash13.Name = "TNameShakhash13";
-            this.TNameShakhash13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNameShakhash13.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNameShakhash13.ReadOnly = true;
             this.TNameShakhash13.Size = new System.Drawing.Size(312, 20);
             this.TNameShakhash13.TabIndex = 2;
-            this.TNameShakhash13.TypeAll = FensaroTextbox.TypeAll.Standard;
+            this.TNameShakhash13.TypeAll = fensaro.TypeAll.Standard;
             this.TNameShakhash13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash13.WatermarkText = "انتخاب با F1";
             // 
@@ -778,10 +778,10 @@ namespace Bravara
             this.TDate13.Location = new System.Drawing.Point(311, 83);
             this.TDate13.MaxLength = 10;
             this.TDate13.Name = "TDate13";
-            this.TDate13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDate13.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDate13.Size = new System.Drawing.Size(114, 20);
             this.TDate13.TabIndex = 5;
-            this.TDate13.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate13.TypeAll = fensaro.TypeAll.Date;
             this.TDate13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TId13
@@ -796,11 +796,11 @@ namespace Bravara
             this.TId13.Location = new System.Drawing.Point(11, 45);
             this.TId13.MaxLength = 9;
             this.TId13.Name = "TId13";
-            this.TId13.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEjbari;
+            this.TId13.NoeEjbariAll = fensaro.NoeEjbariAll.NotEjbari;
             this.TId13.ShortcutsEnabled = false;
             this.TId13.Size = new System.Drawing.Size(30, 20);
             this.TId13.TabIndex = 0;
-            this.TId13.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId13.TypeAll = fensaro.TypeAll.number;
             this.TId13.Visible = false;
             this.TId13.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId13.TextChanged += new System.EventHandler(this.TId13_TextChanged);

@@ -2,7 +2,7 @@ using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using DevComponents.DotNetBar.Rendering;
 using Janus.Windows.GridEX;
@@ -403,7 +403,7 @@ public partial class Frm_AR_MohasebeFardi : Form
         MohatPay8.Location = new Point(63, 59);
         MohatPay8.MaxLength = 10;
         MohatPay8.Name = "MohatPay8";
-        MohatPay8.NoeEjbariAll = NoeEjbariAll.Normal;
+        MohatPay8.NoeEjbariAll = NoeEjbariAll.normal;
         MohatPay8.Size = new Size(92, 20);
         MohatPay8.TabIndex = 494;
         MohatPay8.TypeAll = TypeAll.Date;
@@ -415,7 +415,7 @@ public partial class Frm_AR_MohasebeFardi : Form
         TNameShakhash8.Location = new Point(63, 4);
         TNameShakhash8.MaxLength = 150;
         TNameShakhash8.Name = "TNameShakhash8";
-        TNameShakhash8.NoeEjbariAll = NoeEjbariAll.Normal;
+        TNameShakhash8.NoeEjbariAll = NoeEjbariAll.normal;
         TNameShakhash8.ReadOnly = true;
         TNameShakhash8.Size = new Size(272, 20);
         TNameShakhash8.TabIndex = 2;
@@ -429,7 +429,7 @@ public partial class Frm_AR_MohasebeFardi : Form
         TMabK.Location = new Point(741, 59);
         TMabK.MaxLength = 15;
         TMabK.Name = "TMabK";
-        TMabK.NoeEjbariAll = NoeEjbariAll.Normal;
+        TMabK.NoeEjbariAll = NoeEjbariAll.normal;
         TMabK.Size = new Size(105, 20);
         TMabK.TabIndex = 5;
         TMabK.TypeAll = TypeAll.Decimal;
@@ -451,7 +451,7 @@ public partial class Frm_AR_MohasebeFardi : Form
         TDate8.Location = new Point(243, 59);
         TDate8.MaxLength = 10;
         TDate8.Name = "TDate8";
-        TDate8.NoeEjbariAll = NoeEjbariAll.Normal;
+        TDate8.NoeEjbariAll = NoeEjbariAll.normal;
         TDate8.Size = new Size(92, 20);
         TDate8.TabIndex = 6;
         TDate8.TypeAll = TypeAll.Date;
@@ -463,7 +463,7 @@ public partial class Frm_AR_MohasebeFardi : Form
         TShSabti8.Location = new Point(533, 4);
         TShSabti8.MaxLength = 150;
         TShSabti8.Name = "TShSabti8";
-        TShSabti8.NoeEjbariAll = NoeEjbariAll.Normal;
+        TShSabti8.NoeEjbariAll = NoeEjbariAll.normal;
         TShSabti8.ReadOnly = true;
         TShSabti8.Size = new Size(313, 20);
         TShSabti8.TabIndex = 1;

@@ -3,7 +3,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using System.Data.SqlClient;
-using FensaroTextbox;
+using fensaro;
 using FarsiMessageBox;
 namespace Bravara
 {

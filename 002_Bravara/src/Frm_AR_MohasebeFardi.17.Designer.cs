@@ -26,10 +26,10 @@ namespace Bravara
             this.TSharh10.Location = new System.Drawing.Point(63, 143);
             this.TSharh10.MaxLength = 150;
             this.TSharh10.Name = "TSharh10";
-            this.TSharh10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharh10.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharh10.Size = new System.Drawing.Size(783, 20);
             this.TSharh10.TabIndex = 15;
-            this.TSharh10.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TSharh10.TypeAll = fensaro.TypeAll.Horof;
             this.TSharh10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX189
@@ -52,10 +52,10 @@ namespace Bravara
             this.MohatPay10.Location = new System.Drawing.Point(63, 42);
             this.MohatPay10.MaxLength = 10;
             this.MohatPay10.Name = "MohatPay10";
-            this.MohatPay10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.MohatPay10.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.MohatPay10.Size = new System.Drawing.Size(92, 20);
             this.MohatPay10.TabIndex = 5;
-            this.MohatPay10.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.MohatPay10.TypeAll = fensaro.TypeAll.Tarikh;
             this.MohatPay10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNameShakhash10
@@ -67,11 +67,11 @@ namespace Bravara
             this.TNameShakhash10.Location = new System.Drawing.Point(63, 16);
             this.TNameShakhash10.MaxLength = 150;
             this.TNameShakhash10.Name = "TNameShakhash10";
-            this.TNameShakhash10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNameShakhash10.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNameShakhash10.ReadOnly = true;
             this.TNameShakhash10.Size = new System.Drawing.Size(272, 20);
             this.TNameShakhash10.TabIndex = 2;
-            this.TNameShakhash10.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TNameShakhash10.TypeAll = fensaro.TypeAll.Horof;
             this.TNameShakhash10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash10.WatermarkText = "انتخاب باF1";
             // 
@@ -97,10 +97,10 @@ namespace Bravara
             this.TDate10.Location = new System.Drawing.Point(243, 42);
             this.TDate10.MaxLength = 10;
             this.TDate10.Name = "TDate10";
-            this.TDate10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDate10.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDate10.Size = new System.Drawing.Size(92, 20);
             this.TDate10.TabIndex = 4;
-            this.TDate10.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDate10.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDate10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShSabti10
@@ -112,11 +112,11 @@ namespace Bravara
             this.TShSabti10.Location = new System.Drawing.Point(533, 16);
             this.TShSabti10.MaxLength = 150;
             this.TShSabti10.Name = "TShSabti10";
-            this.TShSabti10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TShSabti10.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TShSabti10.ReadOnly = true;
             this.TShSabti10.Size = new System.Drawing.Size(313, 20);
             this.TShSabti10.TabIndex = 1;
-            this.TShSabti10.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TShSabti10.TypeAll = fensaro.TypeAll.Horof;
             this.TShSabti10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti10.WatermarkText = "انتخاب باF1";
             // 
@@ -129,11 +129,11 @@ namespace Bravara
             this.TId10.Location = new System.Drawing.Point(11, 39);
             this.TId10.MaxLength = 9;
             this.TId10.Name = "TId10";
-            this.TId10.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId10.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId10.ShortcutsEnabled = false;
             this.TId10.Size = new System.Drawing.Size(30, 20);
             this.TId10.TabIndex = 0;
-            this.TId10.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TId10.TypeAll = fensaro.TypeAll.Adad;
             this.TId10.Visible = false;
             this.TId10.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId10.TextChanged += new System.EventHandler(this.TId10_TextChanged);
@@ -497,10 +497,10 @@ namespace Bravara
             this.TTMT.Location = new System.Drawing.Point(62, 67);
             this.TTMT.MaxLength = 3;
             this.TTMT.Name = "TTMT";
-            this.TTMT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TTMT.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TTMT.Size = new System.Drawing.Size(105, 20);
             this.TTMT.TabIndex = 8;
-            this.TTMT.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TTMT.TypeAll = fensaro.TypeAll.Adad;
             this.TTMT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX191
@@ -523,10 +523,10 @@ namespace Bravara
             this.TMST.Location = new System.Drawing.Point(270, 67);
             this.TMST.MaxLength = 9;
             this.TMST.Name = "TMST";
-            this.TMST.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TMST.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TMST.Size = new System.Drawing.Size(105, 20);
             this.TMST.TabIndex = 7;
-            this.TMST.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TMST.TypeAll = fensaro.TypeAll.Horof;
             this.TMST.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMST.WatermarkText = "متر مربع";
             this.TMST.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMST_KeyPress);
@@ -552,10 +552,10 @@ namespace Bravara
             this.TMT11.Location = new System.Drawing.Point(347, 118);
             this.TMT11.MaxLength = 15;
             this.TMT11.Name = "TMT11";
-            this.TMT11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TMT11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TMT11.Size = new System.Drawing.Size(98, 20);
             this.TMT11.TabIndex = 14;
-            this.TMT11.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMT11.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMT11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT11.WatermarkText = "مبلغ";
             // 
@@ -569,10 +569,10 @@ namespace Bravara
             this.TDT11.Location = new System.Drawing.Point(444, 118);
             this.TDT11.MaxLength = 5;
             this.TDT11.Name = "TDT11";
-            this.TDT11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TDT11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TDT11.Size = new System.Drawing.Size(42, 20);
             this.TDT11.TabIndex = 13;
-            this.TDT11.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TDT11.TypeAll = fensaro.TypeAll.Horof;
             this.TDT11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT11.WatermarkText = "درصد";
             // 
@@ -597,10 +597,10 @@ namespace Bravara
             this.TMabkol11.Location = new System.Drawing.Point(63, 117);
             this.TMabkol11.MaxLength = 15;
             this.TMabkol11.Name = "TMabkol11";
-            this.TMabkol11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TMabkol11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TMabkol11.Size = new System.Drawing.Size(185, 20);
             this.TMabkol11.TabIndex = 0;
-            this.TMabkol11.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabkol11.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabkol11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX205
@@ -623,10 +623,10 @@ namespace Bravara
             this.TMabAvarez11.Location = new System.Drawing.Point(741, 119);
             this.TMabAvarez11.MaxLength = 15;
             this.TMabAvarez11.Name = "TMabAvarez11";
-            this.TMabAvarez11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TMabAvarez11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TMabAvarez11.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez11.TabIndex = 11;
-            this.TMabAvarez11.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabAvarez11.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabAvarez11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez11.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez11_KeyUp);
             // 
@@ -661,10 +661,10 @@ namespace Bravara
             this.TSharh11.Location = new System.Drawing.Point(63, 143);
             this.TSharh11.MaxLength = 150;
             this.TSharh11.Name = "TSharh11";
-            this.TSharh11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharh11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharh11.Size = new System.Drawing.Size(783, 20);
             this.TSharh11.TabIndex = 15;
-            this.TSharh11.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TSharh11.TypeAll = fensaro.TypeAll.Horof;
             this.TSharh11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX208
@@ -687,10 +687,10 @@ namespace Bravara
             this.MohatPay11.Location = new System.Drawing.Point(63, 42);
             this.MohatPay11.MaxLength = 10;
             this.MohatPay11.Name = "MohatPay11";
-            this.MohatPay11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.MohatPay11.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.MohatPay11.Size = new System.Drawing.Size(104, 20);
             this.MohatPay11.TabIndex = 5;
-            this.MohatPay11.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.MohatPay11.TypeAll = fensaro.TypeAll.Tarikh;
             this.MohatPay11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNameShakhash11
@@ -702,11 +702,11 @@ namespace Bravara
             this.TNameShakhash11.Location = new System.Drawing.Point(63, 16);
             this.TNameShakhash11.MaxLength = 150;
             this.TNameShakhash11.Name = "TNameShakhash11";
-            this.TNameShakhash11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNameShakhash11.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNameShakhash11.ReadOnly = true;
             this.TNameShakhash11.Size = new System.Drawing.Size(312, 20);
             this.TNameShakhash11.TabIndex = 2;
-            this.TNameShakhash11.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TNameShakhash11.TypeAll = fensaro.TypeAll.Horof;
             this.TNameShakhash11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash11.WatermarkText = "انتخاب با F1";
             // 
@@ -732,10 +732,10 @@ namespace Bravara
             this.TDate11.Location = new System.Drawing.Point(270, 41);
             this.TDate11.MaxLength = 10;
             this.TDate11.Name = "TDate11";
-            this.TDate11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TDate11.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TDate11.Size = new System.Drawing.Size(105, 20);
             this.TDate11.TabIndex = 4;
-            this.TDate11.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDate11.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDate11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShSabti11
@@ -747,11 +747,11 @@ namespace Bravara
             this.TShSabti11.Location = new System.Drawing.Point(533, 16);
             this.TShSabti11.MaxLength = 150;
             this.TShSabti11.Name = "TShSabti11";
-            this.TShSabti11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TShSabti11.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TShSabti11.ReadOnly = true;
             this.TShSabti11.Size = new System.Drawing.Size(313, 20);
             this.TShSabti11.TabIndex = 1;
-            this.TShSabti11.TypeAll = FensaroTextbox.TypeAll.Horof;
+            this.TShSabti11.TypeAll = fensaro.TypeAll.Horof;
             this.TShSabti11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti11.WatermarkText = "انتخاب با F1";
             // 
@@ -764,11 +764,11 @@ namespace Bravara
             this.TId11.Location = new System.Drawing.Point(11, 39);
             this.TId11.MaxLength = 9;
             this.TId11.Name = "TId11";
-            this.TId11.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId11.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId11.ShortcutsEnabled = false;
             this.TId11.Size = new System.Drawing.Size(30, 20);
             this.TId11.TabIndex = 0;
-            this.TId11.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TId11.TypeAll = fensaro.TypeAll.Adad;
             this.TId11.Visible = false;
             this.TId11.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId11.TextChanged += new System.EventHandler(this.TId11_TextChanged);

@@ -151,10 +151,10 @@ namespace Bravara
             this.TDarsadAzaf.Location = new System.Drawing.Point(557, 53);
             this.TDarsadAzaf.MaxLength = 5;
             this.TDarsadAzaf.Name = "TDarsadAzaf";
-            this.TDarsadAzaf.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TDarsadAzaf.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TDarsadAzaf.Size = new System.Drawing.Size(105, 20);
             this.TDarsadAzaf.TabIndex = 5;
-            this.TDarsadAzaf.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TDarsadAzaf.TypeAll = fensaro.TypeAll.String;
             this.TDarsadAzaf.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TDarsadAzaf.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDarsadAzaf_KeyPress);
             // 
@@ -196,10 +196,10 @@ namespace Bravara
             this.TOmreDarakht.Location = new System.Drawing.Point(765, 53);
             this.TOmreDarakht.MaxLength = 9;
             this.TOmreDarakht.Name = "TOmreDarakht";
-            this.TOmreDarakht.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Jostokhoo;
+            this.TOmreDarakht.NoeEjbariAll = fensaro.NoeEjbariAll.Jostokhoo;
             this.TOmreDarakht.Size = new System.Drawing.Size(105, 20);
             this.TOmreDarakht.TabIndex = 4;
-            this.TOmreDarakht.TypeAll = FensaroTextbox.TypeAll.Dorost;
+            this.TOmreDarakht.TypeAll = fensaro.TypeAll.Dorost;
             this.TOmreDarakht.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX211
@@ -248,10 +248,10 @@ namespace Bravara
             this.TMT12.Location = new System.Drawing.Point(368, 106);
             this.TMT12.MaxLength = 15;
             this.TMT12.Name = "TMT12";
-            this.TMT12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMT12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMT12.Size = new System.Drawing.Size(105, 20);
             this.TMT12.TabIndex = 11;
-            this.TMT12.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMT12.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMT12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMT12.WatermarkText = "مبلغ";
             // 
@@ -268,10 +268,10 @@ namespace Bravara
             this.TDT12.Location = new System.Drawing.Point(472, 106);
             this.TDT12.MaxLength = 5;
             this.TDT12.Name = "TDT12";
-            this.TDT12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TDT12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TDT12.Size = new System.Drawing.Size(42, 20);
             this.TDT12.TabIndex = 10;
-            this.TDT12.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TDT12.TypeAll = fensaro.TypeAll.String;
             this.TDT12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TDT12.WatermarkText = "درصد";
             // 
@@ -299,10 +299,10 @@ namespace Bravara
             this.TMabkol12.Location = new System.Drawing.Point(87, 105);
             this.TMabkol12.MaxLength = 15;
             this.TMabkol12.Name = "TMabkol12";
-            this.TMabkol12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMabkol12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMabkol12.Size = new System.Drawing.Size(182, 20);
             this.TMabkol12.TabIndex = 12;
-            this.TMabkol12.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabkol12.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabkol12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX216
@@ -328,10 +328,10 @@ namespace Bravara
             this.TMabAvarez12.Location = new System.Drawing.Point(765, 105);
             this.TMabAvarez12.MaxLength = 15;
             this.TMabAvarez12.Name = "TMabAvarez12";
-            this.TMabAvarez12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMabAvarez12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMabAvarez12.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez12.TabIndex = 8;
-            this.TMabAvarez12.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabAvarez12.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabAvarez12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMabAvarez12.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez12_KeyUp);
             // 
@@ -369,10 +369,10 @@ namespace Bravara
             this.TSharh12.Location = new System.Drawing.Point(87, 131);
             this.TSharh12.MaxLength = 150;
             this.TSharh12.Name = "TSharh12";
-            this.TSharh12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TSharh12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TSharh12.Size = new System.Drawing.Size(783, 20);
             this.TSharh12.TabIndex = 13;
-            this.TSharh12.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TSharh12.TypeAll = fensaro.TypeAll.String;
             this.TSharh12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX219
@@ -398,10 +398,10 @@ namespace Bravara
             this.MohatPay12.Location = new System.Drawing.Point(87, 27);
             this.MohatPay12.MaxLength = 15;
             this.MohatPay12.Name = "MohatPay12";
-            this.MohatPay12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Jostokhoo;
+            this.MohatPay12.NoeEjbariAll = fensaro.NoeEjbariAll.Jostokhoo;
             this.MohatPay12.Size = new System.Drawing.Size(92, 20);
             this.MohatPay12.TabIndex = 3;
-            this.MohatPay12.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.MohatPay12.TypeAll = fensaro.TypeAll.Tarikh;
             this.MohatPay12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TNameShakhash12
@@ -416,11 +416,11 @@ namespace Bravara
             this.TNameShakhash12.Location = new System.Drawing.Point(557, 27);
             this.TNameShakhash12.MaxLength = 150;
             this.TNameShakhash12.Name = "TNameShakhash12";
-            this.TNameShakhash12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Jostokhoo;
+            this.TNameShakhash12.NoeEjbariAll = fensaro.NoeEjbariAll.Jostokhoo;
             this.TNameShakhash12.ReadOnly = true;
             this.TNameShakhash12.Size = new System.Drawing.Size(313, 20);
             this.TNameShakhash12.TabIndex = 1;
-            this.TNameShakhash12.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TNameShakhash12.TypeAll = fensaro.TypeAll.String;
             this.TNameShakhash12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TNameShakhash12.WatermarkText = "انتخاب با F1";
             // 
@@ -449,10 +449,10 @@ namespace Bravara
             this.TDate12.Location = new System.Drawing.Point(267, 27);
             this.TDate12.MaxLength = 15;
             this.TDate12.Name = "TDate12";
-            this.TDate12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Jostokhoo;
+            this.TDate12.NoeEjbariAll = fensaro.NoeEjbariAll.Jostokhoo;
             this.TDate12.Size = new System.Drawing.Size(92, 20);
             this.TDate12.TabIndex = 2;
-            this.TDate12.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+            this.TDate12.TypeAll = fensaro.TypeAll.Tarikh;
             this.TDate12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TId12
@@ -467,11 +467,11 @@ namespace Bravara
             this.TId12.Location = new System.Drawing.Point(11, 39);
             this.TId12.MaxLength = 9;
             this.TId12.Name = "TId12";
-            this.TId12.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TId12.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TId12.ShortcutsEnabled = false;
             this.TId12.Size = new System.Drawing.Size(30, 20);
             this.TId12.TabIndex = 0;
-            this.TId12.TypeAll = FensaroTextbox.TypeAll.Dorost;
+            this.TId12.TypeAll = fensaro.TypeAll.Dorost;
             this.TId12.Visible = false;
             this.TId12.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TId12.TextChanged += new System.EventHandler(this.TId12_TextChanged);
@@ -701,11 +701,11 @@ namespace Bravara
             this.TId19.Location = new System.Drawing.Point(7, 48);
             this.TId19.MaxLength = 9;
             this.TId19.Name = "TId19";
-            this.TId19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TId19.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TId19.ShortcutsEnabled = false;
             this.TId19.Size = new System.Drawing.Size(30, 20);
             this.TId19.TabIndex = 715;
-            this.TId19.TypeAll = FensaroTextbox.TypeAll.Dorost;
+            this.TId19.TypeAll = fensaro.TypeAll.Dorost;
             this.TId19.Visible = false;
             this.TId19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TId19.TextChanged += new System.EventHandler(this.TId19_TextChanged);
@@ -722,11 +722,11 @@ namespace Bravara
             this.TNameShakhash19.Location = new System.Drawing.Point(559, 25);
             this.TNameShakhash19.MaxLength = 150;
             this.TNameShakhash19.Name = "TNameShakhash19";
-            this.TNameShakhash19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Jostokhoo;
+            this.TNameShakhash19.NoeEjbariAll = fensaro.NoeEjbariAll.Jostokhoo;
             this.TNameShakhash19.ReadOnly = true;
             this.TNameShakhash19.Size = new System.Drawing.Size(307, 20);
             this.TNameShakhash19.TabIndex = 1;
-            this.TNameShakhash19.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TNameShakhash19.TypeAll = fensaro.TypeAll.String;
             this.TNameShakhash19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TNameShakhash19.WatermarkText = "انتخاب با F1";
             // 
@@ -815,10 +815,10 @@ namespace Bravara
             this.TMetrMorabe.Location = new System.Drawing.Point(84, 51);
             this.TMetrMorabe.MaxLength = 150;
             this.TMetrMorabe.Name = "TMetrMorabe";
-            this.TMetrMorabe.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMetrMorabe.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMetrMorabe.Size = new System.Drawing.Size(92, 20);
             this.TMetrMorabe.TabIndex = 5;
-            this.TMetrMorabe.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TMetrMorabe.TypeAll = fensaro.TypeAll.String;
             this.TMetrMorabe.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX285
@@ -856,10 +856,10 @@ namespace Bravara
             this.TMT19.Location = new System.Drawing.Point(366, 104);
             this.TMT19.MaxLength = 150;
             this.TMT19.Name = "TMT19";
-            this.TMT19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMT19.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMT19.Size = new System.Drawing.Size(105, 20);
             this.TMT19.TabIndex = 11;
-            this.TMT19.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMT19.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMT19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMT19.WatermarkText = "مبلغ";
             // 
@@ -876,10 +876,10 @@ namespace Bravara
             this.TDT19.Location = new System.Drawing.Point(470, 104);
             this.TDT19.MaxLength = 150;
             this.TDT19.Name = "TDT19";
-            this.TDT19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TDT19.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TDT19.Size = new System.Drawing.Size(42, 20);
             this.TDT19.TabIndex = 10;
-            this.TDT19.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TDT19.TypeAll = fensaro.TypeAll.String;
             this.TDT19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TDT19.WatermarkText = "درصد";
             // 
@@ -906,10 +906,10 @@ namespace Bravara
             this.TMabkol19.Location = new System.Drawing.Point(84, 104);
             this.TMabkol19.MaxLength = 150;
             this.TMabkol19.Name = "TMabkol19";
-            this.TMabkol19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMabkol19.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
             this.TMabkol19.Size = new System.Drawing.Size(181, 20);
             this.TMabkol19.TabIndex = 702;
-            this.TMabkol19.TypeAll = FensaroTextbox.TypeAll.Mablagh;
+            this.TMabkol19.TypeAll = fensaro.TypeAll.Mablagh;
             this.TMabkol19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX290
@@ -935,7 +935,7 @@ namespace Bravara
             this.TMabAvarez19.Location = new System.Drawing.Point(762, 104);
             this.TMabAvarez19.MaxLength = 150;
             this.TMabAvarez19.Name = "TMabAvarez19";
-            this.TMabAvarez19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Sabt;
+            this.TMabAvarez19.NoeEjbariAll = fensaro.NoeEjbariAll.Sabt;
         }
 
         #endregion

@@ -2,7 +2,7 @@ using Janus.Windows.GridEX.EditControls;
 using System.Windows.Forms;
 using Janus.Windows.GridEX;
 using System.Data;
-using FensaroTextbox;
+using fensaro;
 using System;
 using Fensaro;
 using DevComponents.DotNetBar.Controls;

@@ -1,4 +1,4 @@
-using FensaroTextbox;
+using fensaro;
 using System;
 using System.Data;
 using System.Windows.Forms;

@@ -1,7 +1,7 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using Fensaro;
 using FarsiMessageBox;
 using FarsiRichTextBox;

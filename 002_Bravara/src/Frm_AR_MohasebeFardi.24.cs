@@ -4,7 +4,7 @@ using System.Data.SqlClient;
 using System.Linq;
 using System.Windows.Forms;
 using Fensaro;
-using FensaroTextbox;
+using fensaro;
 
 
 

@@ -1,4 +1,4 @@
-using FensaroTextbox;
+using fensaro;
 using Bravara;
 using System;
 using System.Data;

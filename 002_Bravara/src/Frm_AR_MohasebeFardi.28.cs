@@ -1,4 +1,4 @@
-using ChekadTextbox;
+using fensaro;
 using System;
 using System.ComponentModel;
 using System.Data;

@@ -1,6 +1,6 @@
 using System;
 using System.Windows.Forms;
-using ChekadTextbox;
+using fensaro;
 using DevComponents.DotNetBar;
 using DevComponents.DotNetBar.Controls;
 using Janus.Windows.GridEX;

@@ -8,7 +8,7 @@ using BarcodeLib;
 using BarcodeLib.Symbologies;
 using System.Data.SqlClient;
 using Fensaro;
-using FensaroTextbox;
+using fensaro;
 
 namespace Bravara
 {

@@ -3,7 +3,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using calriro;
-using ChekadTextbox;
+using fensaro;
 using Miritor;
 using DevComponents.DotNetBar.Controls;
 using Janus.Windows.GridEX;

@@ -3,7 +3,7 @@ using System.Windows.Forms;
 using Fensaro;
 using Miritor;
 using Bravara;
-using FensaroTextbox;
+using fensaro;
 using Janus.Windows.GridEX;
 using Fensaro_MahasebeBardaripardakht;
 using fensaro_AllForm;

@@ -1,6 +1,6 @@
 using System;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using FarsiMessageBox;
 
 namespace Bravara

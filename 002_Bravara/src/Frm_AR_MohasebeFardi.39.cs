@@ -21,31 +21,31 @@ namespace Bravara
 {
     public partial class Frm_AR_MohasebeFardi : Form
     {
-        internal ChekadTextbox.TextboxX_chekadAll TMahT;
-        internal ChekadTextbox.TextboxX_chekadAll TMabGT;
-        internal ChekadTextbox.TextboxX_chekadAll TZaribGT;
-        internal ChekadTextbox.TextboxX_chekadAll TSumAvarez2;
-        internal ChekadTextbox.TextboxX_chekadAll TMabkol3;
-        internal ChekadTextbox.TextboxX_chekadAll TMT3;
-        internal ChekadTextbox.TextboxX_chekadAll TMabAvarez3;
-        internal ChekadTextbox.TextboxX_chekadAll TAvarezKarshenasi2;
-        internal ChekadTextbox.TextboxX_chekadAll TMasahatK3;
-        internal ChekadTextbox.TextboxX_chekadAll TZirBana;
-        internal ChekadTextbox.TextboxX_chekadAll TMsG;
-        internal ChekadTextbox.TextboxX_chekadAll TTolG;
-        internal ChekadTextbox.TextboxX_chekadAll TArzG;
-        internal ChekadTextbox.TextboxX_chekadAll TMsV;
-        internal ChekadTextbox.TextboxX_chekadAll TMSF;
-        internal ChekadTextbox.TextboxX_chekadAll TMST;
-        internal ChekadTextbox.TextboxX_chekadAll TMasAyan;
-        internal ChekadTextbox.TextboxX_chekadAll TMArse;
-        internal ChekadTextbox.TextboxX_chekadAll TMTon;
-        internal ChekadTextbox.TextboxX_chekadAll TMMokab;
-        internal ChekadTextbox.TextboxX_chekadAll TZekhamath;
-        internal ChekadTextbox.TextboxX_chekadAll TArzh;
-        internal ChekadTextbox.TextboxX_chekadAll TTolh;
-        internal ChekadTextbox.TextboxX_chekadAll TArzD;
-        internal ChekadTextbox.TextboxX_chekadAll TMabTon;
+        internal fensaro.TextboxX_chekadAll TMahT;
+        internal fensaro.TextboxX_chekadAll TMabGT;
+        internal fensaro.TextboxX_chekadAll TZaribGT;
+        internal fensaro.TextboxX_chekadAll TSumAvarez2;
+        internal fensaro.TextboxX_chekadAll TMabkol3;
+        internal fensaro.TextboxX_chekadAll TMT3;
+        internal fensaro.TextboxX_chekadAll TMabAvarez3;
+        internal fensaro.TextboxX_chekadAll TAvarezKarshenasi2;
+        internal fensaro.TextboxX_chekadAll TMasahatK3;
+        internal fensaro.TextboxX_chekadAll TZirBana;
+        internal fensaro.TextboxX_chekadAll TMsG;
+        internal fensaro.TextboxX_chekadAll TTolG;
+        internal fensaro.TextboxX_chekadAll TArzG;
+        internal fensaro.TextboxX_chekadAll TMsV;
+        internal fensaro.TextboxX_chekadAll TMSF;
+        internal fensaro.TextboxX_chekadAll TMST;
+        internal fensaro.TextboxX_chekadAll TMasAyan;
+        internal fensaro.TextboxX_chekadAll TMArse;
+        internal fensaro.TextboxX_chekadAll TMTon;
+        internal fensaro.TextboxX_chekadAll TMMokab;
+        internal fensaro.TextboxX_chekadAll TZekhamath;
+        internal fensaro.TextboxX_chekadAll TArzh;
+        internal fensaro.TextboxX_chekadAll TTolh;
+        internal fensaro.TextboxX_chekadAll TArzD;
+        internal fensaro.TextboxX_chekadAll TMabTon;
 
         /// <summary>
         /// Recomputes the charge from the rate on every key release, then carries it into the total

@@ -1,7 +1,7 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 
 #pragma warning disable CS1591
 

@@ -4,7 +4,7 @@ using System.Data;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
-using ChekadTextbox;
+using fensaro;
 using Control = System.Windows.Forms.Control;
 using DataTable = System.Data.DataTable;
 using DevComponents.DotNetBar.Controls;

@@ -177,11 +177,11 @@ namespace Bravara
           this.TId.Location = new System.Drawing.Point(335, 71);
           this.TId.MaxLength = 9;
           this.TId.Name = "TId";
-          this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TId.ShortcutsEnabled = false;
           this.TId.Size = new System.Drawing.Size(47, 20);
           this.TId.TabIndex = 1;
-          this.TId.TypeAll = FensaroTextbox.TypeAll.عدد;
+          this.TId.TypeAll = fensaro.TypeAll.عدد;
           this.TId.Visible = false;
           this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
@@ -211,10 +211,10 @@ namespace Bravara
           this.TMabkol.Location = new System.Drawing.Point(6, 101);
           this.TMabkol.MaxLength = 15;
           this.TMabkol.Name = "TMabkol";
-          this.TMabkol.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TMabkol.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TMabkol.Size = new System.Drawing.Size(178, 20);
           this.TMabkol.TabIndex = 0;
-          this.TMabkol.TypeAll = FensaroTextbox.TypeAll.رقم;
+          this.TMabkol.TypeAll = fensaro.TypeAll.رقم;
           this.TMabkol.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           // 
           // labelX8
@@ -238,10 +238,10 @@ namespace Bravara
           this.TMT.Location = new System.Drawing.Point(288, 101);
           this.TMT.MaxLength = 15;
           this.TMT.Name = "TMT";
-          this.TMT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TMT.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TMT.Size = new System.Drawing.Size(171, 20);
           this.TMT.TabIndex = 12;
-          this.TMT.TypeAll = FensaroTextbox.TypeAll.رقم;
+          this.TMT.TypeAll = fensaro.TypeAll.رقم;
           this.TMT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TMT.WatermarkText = "مبلغ";
           this.TMT.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TMT_KeyDown);
@@ -259,10 +259,10 @@ namespace Bravara
           this.TDT.Location = new System.Drawing.Point(458, 101);
           this.TDT.MaxLength = 5;
           this.TDT.Name = "TDT";
-          this.TDT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TDT.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TDT.Size = new System.Drawing.Size(53, 20);
           this.TDT.TabIndex = 11;
-          this.TDT.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TDT.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TDT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TDT.WatermarkText = "درصد";
           this.TDT.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDT_KeyDown);
@@ -289,10 +289,10 @@ namespace Bravara
           this.TMabAvarez.Location = new System.Drawing.Point(773, 101);
           this.TMabAvarez.MaxLength = 15;
           this.TMabAvarez.Name = "TMabAvarez";
-          this.TMabAvarez.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TMabAvarez.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TMabAvarez.Size = new System.Drawing.Size(178, 20);
           this.TMabAvarez.TabIndex = 9;
-          this.TMabAvarez.TypeAll = FensaroTextbox.TypeAll.رقم;
+          this.TMabAvarez.TypeAll = fensaro.TypeAll.رقم;
           this.TMabAvarez.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TMabAvarez.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez_KeyDown);
           this.TMabAvarez.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMabAvarez_KeyPress);
@@ -317,10 +317,10 @@ namespace Bravara
           this.TDate.Location = new System.Drawing.Point(6, 45);
           this.TDate.MaxLength = 10;
           this.TDate.Name = "TDate";
-          this.TDate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TDate.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TDate.Size = new System.Drawing.Size(178, 20);
           this.TDate.TabIndex = 6;
-          this.TDate.TypeAll = FensaroTextbox.TypeAll.زمان;
+          this.TDate.TypeAll = fensaro.TypeAll.زمان;
           this.TDate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           // 
           // labelX6
@@ -343,10 +343,10 @@ namespace Bravara
           this.TSharh.Location = new System.Drawing.Point(5, 129);
           this.TSharh.MaxLength = 200;
           this.TSharh.Name = "TSharh";
-          this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TSharh.Size = new System.Drawing.Size(945, 20);
           this.TSharh.TabIndex = 13;
-          this.TSharh.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TSharh.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
           // 
@@ -359,10 +359,10 @@ namespace Bravara
           this.TL.Location = new System.Drawing.Point(773, 47);
           this.TL.MaxLength = 6;
           this.TL.Name = "TL";
-          this.TL.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TL.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TL.Size = new System.Drawing.Size(178, 20);
           this.TL.TabIndex = 4;
-          this.TL.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TL.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TL.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TL.Leave += new System.EventHandler(this.TL_Leave);
           this.TL.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TL_KeyPress);
@@ -528,10 +528,10 @@ namespace Bravara
           this.TNameShakhash.Location = new System.Drawing.Point(677, 20);
           this.TNameShakhash.MaxLength = 150;
           this.TNameShakhash.Name = "TNameShakhash";
-          this.TNameShakhash.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TNameShakhash.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TNameShakhash.Size = new System.Drawing.Size(274, 20);
           this.TNameShakhash.TabIndex = 1;
-          this.TNameShakhash.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TNameShakhash.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TNameShakhash.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TNameShakhash.WatermarkText = "انتخاب با F1";
           this.TNameShakhash.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TLastName_KeyDown);
@@ -762,10 +762,10 @@ namespace Bravara
           this.Arzesh_Karshenasi.Location = new System.Drawing.Point(775, 88);
           this.Arzesh_Karshenasi.MaxLength = 15;
           this.Arzesh_Karshenasi.Name = "Arzesh_Karshenasi";
-          this.Arzesh_Karshenasi.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.Arzesh_Karshenasi.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.Arzesh_Karshenasi.Size = new System.Drawing.Size(110, 20);
           this.Arzesh_Karshenasi.TabIndex = 7;
-          this.Arzesh_Karshenasi.TypeAll = FensaroTextbox.TypeAll.رقم;
+          this.Arzesh_Karshenasi.TypeAll = fensaro.TypeAll.رقم;
           this.Arzesh_Karshenasi.Visible = false;
           this.Arzesh_Karshenasi.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           // 
@@ -778,11 +778,11 @@ namespace Bravara
           this.TId18.Location = new System.Drawing.Point(28, 54);
           this.TId18.MaxLength = 9;
           this.TId18.Name = "TId18";
-          this.TId18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
+          this.TId18.NoeEjbariAll = fensaro.NoeEjbariAll.لاتین_بزرگ_و_کوچک;
           this.TId18.ShortcutsEnabled = false;
           this.TId18.Size = new System.Drawing.Size(30, 20);
           this.TId18.TabIndex = 670;
-          this.TId18.TypeAll = FensaroTextbox.TypeAll.عدد;
+          this.TId18.TypeAll = fensaro.TypeAll.عدد;
           this.TId18.Visible = false;
           this.TId18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TId18.TextChanged += new System.EventHandler(this.TId18_TextChanged);
@@ -796,11 +796,11 @@ namespace Bravara
           this.TShSabti18.Location = new System.Drawing.Point(580, 34);
           this.TShSabti18.MaxLength = 150;
           this.TShSabti18.Name = "TShSabti18";
-          this.TShSabti18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TShSabti18.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TShSabti18.ReadOnly = true;
           this.TShSabti18.Size = new System.Drawing.Size(305, 20);
           this.TShSabti18.TabIndex = 1;
-          this.TShSabti18.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TShSabti18.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TShSabti18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TShSabti18.WatermarkText = "انتخاب با F1";
           // 
@@ -813,11 +813,11 @@ namespace Bravara
           this.TNameShakhash18.Location = new System.Drawing.Point(84, 35);
           this.TNameShakhash18.MaxLength = 150;
           this.TNameShakhash18.Name = "TNameShakhash18";
-          this.TNameShakhash18.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TNameShakhash18.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TNameShakhash18.ReadOnly = true;
           this.TNameShakhash18.Size = new System.Drawing.Size(313, 20);
           this.TNameShakhash18.TabIndex = 2;
-          this.TNameShakhash18.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TNameShakhash18.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TNameShakhash18.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TNameShakhash18.WatermarkText = "انتخاب با F1";
           // 
@@ -841,10 +841,10 @@ namespace Bravara
           this.TMasahatArse.Location = new System.Drawing.Point(84, 61);
           this.TMasahatArse.MaxLength = 10;
           this.TMasahatArse.Name = "TMasahatArse";
-          this.TMasahatArse.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.تاریخ_و_زمان;
+          this.TMasahatArse.NoeEjbariAll = fensaro.NoeEjbariAll.تاریخ_و_زمان;
           this.TMasahatArse.Size = new System.Drawing.Size(89, 20);
           this.TMasahatArse.TabIndex = 6;
-          this.TMasahatArse.TypeAll = FensaroTextbox.TypeAll.انگلیسی_و_فارسی_با_فاصله;
+          this.TMasahatArse.TypeAll = fensaro.TypeAll.انگلیسی_و_فارسی_با_فاصله;
           this.TMasahatArse.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonMatchingText;
           this.TMasahatArse.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatArse_KeyPress);
           // 

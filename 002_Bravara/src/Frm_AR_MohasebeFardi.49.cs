@@ -33,7 +33,7 @@ namespace Bravara
             System.Windows.Forms.DataGridViewCellStyle dataGridViewCellStyle15 = new System.Windows.Forms.DataGridViewCellStyle();
             this.TMabAvarez19.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez19.TabIndex = 8;
-            this.TMabAvarez19.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TMabAvarez19.TypeAll = fensaro.TypeAll.Money;
             this.TMabAvarez19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TMabAvarez19.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez19_KeyUp);
             // 
@@ -71,10 +71,10 @@ namespace Bravara
             this.TSharh19.Location = new System.Drawing.Point(84, 130);
             this.TSharh19.MaxLength = 150;
             this.TSharh19.Name = "TSharh19";
-            this.TSharh19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TSharh19.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TSharh19.Size = new System.Drawing.Size(783, 20);
             this.TSharh19.TabIndex = 12;
-            this.TSharh19.TypeAll = FensaroTextbox.TypeAll.Strings;
+            this.TSharh19.TypeAll = fensaro.TypeAll.Strings;
             this.TSharh19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // labelX293
@@ -100,10 +100,10 @@ namespace Bravara
             this.MohatPay19.Location = new System.Drawing.Point(84, 25);
             this.MohatPay19.MaxLength = 10;
             this.MohatPay19.Name = "MohatPay19";
-            this.MohatPay19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.MohatPay19.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.MohatPay19.Size = new System.Drawing.Size(92, 20);
             this.MohatPay19.TabIndex = 3;
-            this.MohatPay19.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay19.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // ChSaken19
@@ -131,10 +131,10 @@ namespace Bravara
             this.TDate19.Location = new System.Drawing.Point(278, 25);
             this.TDate19.MaxLength = 10;
             this.TDate19.Name = "TDate19";
-            this.TDate19.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.SendVirgoolBayGani;
+            this.TDate19.NoeEjbariAll = fensaro.NoeEjbariAll.SendVirgoolBayGani;
             this.TDate19.Size = new System.Drawing.Size(92, 20);
             this.TDate19.TabIndex = 2;
-            this.TDate19.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate19.TypeAll = fensaro.TypeAll.Date;
             this.TDate19.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // BtnDel19
@@ -493,11 +493,11 @@ namespace Bravara
             this.TShSabti20.Location = new System.Drawing.Point(396, 7);
             this.TShSabti20.MaxLength = 150;
             this.TShSabti20.Name = "TShSabti20";
-            this.TShSabti20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.SendVirgoolBayGani;
+            this.TShSabti20.NoeEjbariAll = fensaro.NoeEjbariAll.SendVirgoolBayGani;
             this.TShSabti20.ReadOnly = true;
             this.TShSabti20.Size = new System.Drawing.Size(453, 20);
             this.TShSabti20.TabIndex = 1;
-            this.TShSabti20.TypeAll = FensaroTextbox.TypeAll.Strings;
+            this.TShSabti20.TypeAll = fensaro.TypeAll.Strings;
             this.TShSabti20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TShSabti20.WatermarkText = "انتخاب با F1";
             // 
@@ -513,10 +513,10 @@ namespace Bravara
             this.TArzeMabar20.Location = new System.Drawing.Point(396, 59);
             this.TArzeMabar20.MaxLength = 9;
             this.TArzeMabar20.Name = "TArzeMabar20";
-            this.TArzeMabar20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.SendVirgoolBayGani;
+            this.TArzeMabar20.NoeEjbariAll = fensaro.NoeEjbariAll.SendVirgoolBayGani;
             this.TArzeMabar20.Size = new System.Drawing.Size(105, 20);
             this.TArzeMabar20.TabIndex = 7;
-            this.TArzeMabar20.TypeAll = FensaroTextbox.TypeAll.Strings;
+            this.TArzeMabar20.TypeAll = fensaro.TypeAll.Strings;
             this.TArzeMabar20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TArzeMabar20.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TArzeMabar20_KeyPress);
             // 
@@ -543,10 +543,10 @@ namespace Bravara
             this.TMasahatK20.Location = new System.Drawing.Point(745, 59);
             this.TMasahatK20.MaxLength = 9;
             this.TMasahatK20.Name = "TMasahatK20";
-            this.TMasahatK20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.SendVirgoolBayGani;
+            this.TMasahatK20.NoeEjbariAll = fensaro.NoeEjbariAll.SendVirgoolBayGani;
             this.TMasahatK20.Size = new System.Drawing.Size(105, 20);
             this.TMasahatK20.TabIndex = 6;
-            this.TMasahatK20.TypeAll = FensaroTextbox.TypeAll.Strings;
+            this.TMasahatK20.TypeAll = fensaro.TypeAll.Strings;
             this.TMasahatK20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TMasahatK20.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatK20_KeyPress);
             // 
@@ -574,10 +574,10 @@ namespace Bravara
             this.TSumAvarez20.Location = new System.Drawing.Point(9, 214);
             this.TSumAvarez20.MaxLength = 150;
             this.TSumAvarez20.Name = "TSumAvarez20";
-            this.TSumAvarez20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TSumAvarez20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TSumAvarez20.Size = new System.Drawing.Size(239, 20);
             this.TSumAvarez20.TabIndex = 0;
-            this.TSumAvarez20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TSumAvarez20.TypeAll = fensaro.TypeAll.Money;
             this.TSumAvarez20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // labelX29
@@ -603,10 +603,10 @@ namespace Bravara
             this.TAvarezKarshenasi20.Location = new System.Drawing.Point(9, 240);
             this.TAvarezKarshenasi20.MaxLength = 150;
             this.TAvarezKarshenasi20.Name = "TAvarezKarshenasi20";
-            this.TAvarezKarshenasi20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TAvarezKarshenasi20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TAvarezKarshenasi20.Size = new System.Drawing.Size(239, 20);
             this.TAvarezKarshenasi20.TabIndex = 26;
-            this.TAvarezKarshenasi20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TAvarezKarshenasi20.TypeAll = fensaro.TypeAll.Money;
             this.TAvarezKarshenasi20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TAvarezKarshenasi20.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezKarshenasi20_KeyUp);
             // 
@@ -633,10 +633,10 @@ namespace Bravara
             this.TAvarezAtash20.Location = new System.Drawing.Point(396, 240);
             this.TAvarezAtash20.MaxLength = 15;
             this.TAvarezAtash20.Name = "TAvarezAtash20";
-            this.TAvarezAtash20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TAvarezAtash20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TAvarezAtash20.Size = new System.Drawing.Size(105, 20);
             this.TAvarezAtash20.TabIndex = 25;
-            this.TAvarezAtash20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TAvarezAtash20.TypeAll = fensaro.TypeAll.Money;
             this.TAvarezAtash20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TAvarezAtash20.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezAtash20_KeyUp);
             // 
@@ -663,10 +663,10 @@ namespace Bravara
             this.TAvarezFazayeSabz20.Location = new System.Drawing.Point(782, 239);
             this.TAvarezFazayeSabz20.MaxLength = 15;
             this.TAvarezFazayeSabz20.Name = "TAvarezFazayeSabz20";
-            this.TAvarezFazayeSabz20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TAvarezFazayeSabz20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TAvarezFazayeSabz20.Size = new System.Drawing.Size(105, 20);
             this.TAvarezFazayeSabz20.TabIndex = 24;
-            this.TAvarezFazayeSabz20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TAvarezFazayeSabz20.TypeAll = fensaro.TypeAll.Money;
             this.TAvarezFazayeSabz20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TAvarezFazayeSabz20.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezFazayeSabz20_KeyUp);
             // 
@@ -735,10 +735,10 @@ namespace Bravara
             this.MohatPay20.Location = new System.Drawing.Point(10, 33);
             this.MohatPay20.MaxLength = 10;
             this.MohatPay20.Name = "MohatPay20";
-            this.MohatPay20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.SendVirgoolBayGani;
+            this.MohatPay20.NoeEjbariAll = fensaro.NoeEjbariAll.SendVirgoolBayGani;
             this.MohatPay20.Size = new System.Drawing.Size(90, 20);
             this.MohatPay20.TabIndex = 5;
-            this.MohatPay20.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay20.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // labelX36
@@ -764,11 +764,11 @@ namespace Bravara
             this.TId20.Location = new System.Drawing.Point(278, 12);
             this.TId20.MaxLength = 9;
             this.TId20.Name = "TId20";
-            this.TId20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TId20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TId20.ShortcutsEnabled = false;
             this.TId20.Size = new System.Drawing.Size(30, 20);
             this.TId20.TabIndex = 0;
-            this.TId20.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId20.TypeAll = fensaro.TypeAll.number;
             this.TId20.Visible = false;
             this.TId20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TId20.TextChanged += new System.EventHandler(this.TId20_TextChanged);
@@ -882,10 +882,10 @@ namespace Bravara
             this.TMabkol20.Location = new System.Drawing.Point(9, 266);
             this.TMabkol20.MaxLength = 15;
             this.TMabkol20.Name = "TMabkol20";
-            this.TMabkol20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TMabkol20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TMabkol20.Size = new System.Drawing.Size(239, 20);
             this.TMabkol20.TabIndex = 0;
-            this.TMabkol20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TMabkol20.TypeAll = fensaro.TypeAll.Money;
             this.TMabkol20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             // 
             // labelX47
@@ -912,10 +912,10 @@ namespace Bravara
             this.TMT20.Location = new System.Drawing.Point(395, 266);
             this.TMT20.MaxLength = 15;
             this.TMT20.Name = "TMT20";
-            this.TMT20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TMT20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TMT20.Size = new System.Drawing.Size(99, 20);
             this.TMT20.TabIndex = 18;
-            this.TMT20.TypeAll = FensaroTextbox.TypeAll.Money;
+            this.TMT20.TypeAll = fensaro.TypeAll.Money;
             this.TMT20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TMT20.WatermarkText = "مبلغ";
             // 
@@ -932,10 +932,10 @@ namespace Bravara
             this.TDT20.Location = new System.Drawing.Point(494, 266);
             this.TDT20.MaxLength = 5;
             this.TDT20.Name = "TDT20";
-            this.TDT20.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Normal;
+            this.TDT20.NoeEjbariAll = fensaro.NoeEjbariAll.normal;
             this.TDT20.Size = new System.Drawing.Size(56, 20);
             this.TDT20.TabIndex = 17;
-            this.TDT20.TypeAll = FensaroTextbox.TypeAll.Strings;
+            this.TDT20.TypeAll = fensaro.TypeAll.Strings;
             this.TDT20.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonInteractive;
             this.TDT20.WatermarkText = "درصد";
             // 

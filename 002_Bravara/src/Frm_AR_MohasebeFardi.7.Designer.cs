@@ -123,11 +123,11 @@ namespace Bravara
             this.TShSabti.Location = new System.Drawing.Point(437, 7);
             this.TShSabti.MaxLength = 150;
             this.TShSabti.Name = "TShSabti";
-            this.TShSabti.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.TShSabti.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.TShSabti.ReadOnly = true;
             this.TShSabti.Size = new System.Drawing.Size(453, 20);
             this.TShSabti.TabIndex = 1;
-            this.TShSabti.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TShSabti.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TShSabti.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti.WatermarkText = "انتخاب با F1";
             this.TShSabti.KeyDown += new System.Windows.Forms.KeyEventHandler(this.textboxX_fensaroAll1_KeyDown);
@@ -139,10 +139,10 @@ namespace Bravara
             this.TArzeMabar.Location = new System.Drawing.Point(437, 59);
             this.TArzeMabar.MaxLength = 9;
             this.TArzeMabar.Name = "TArzeMabar";
-            this.TArzeMabar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.TArzeMabar.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.TArzeMabar.Size = new System.Drawing.Size(105, 20);
             this.TArzeMabar.TabIndex = 7;
-            this.TArzeMabar.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TArzeMabar.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TArzeMabar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TArzeMabar.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TArzeMabar_KeyPress);
             // labelX40
@@ -162,10 +162,10 @@ namespace Bravara
             this.TMasahatK.Location = new System.Drawing.Point(786, 59);
             this.TMasahatK.MaxLength = 9;
             this.TMasahatK.Name = "TMasahatK";
-            this.TMasahatK.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.TMasahatK.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.TMasahatK.Size = new System.Drawing.Size(105, 20);
             this.TMasahatK.TabIndex = 6;
-            this.TMasahatK.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TMasahatK.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TMasahatK.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasahatK.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatK_KeyPress);
             // labelX39
@@ -186,10 +186,10 @@ namespace Bravara
             this.TSumAvarez.Location = new System.Drawing.Point(9, 214);
             this.TSumAvarez.MaxLength = 150;
             this.TSumAvarez.Name = "TSumAvarez";
-            this.TSumAvarez.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TSumAvarez.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TSumAvarez.Size = new System.Drawing.Size(239, 20);
             this.TSumAvarez.TabIndex = 0;
-            this.TSumAvarez.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TSumAvarez.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TSumAvarez.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX32
             this.labelX32.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -208,10 +208,10 @@ namespace Bravara
             this.TAvarezKarshenasi.Location = new System.Drawing.Point(9, 240);
             this.TAvarezKarshenasi.MaxLength = 150;
             this.TAvarezKarshenasi.Name = "TAvarezKarshenasi";
-            this.TAvarezKarshenasi.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TAvarezKarshenasi.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TAvarezKarshenasi.Size = new System.Drawing.Size(239, 20);
             this.TAvarezKarshenasi.TabIndex = 26;
-            this.TAvarezKarshenasi.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TAvarezKarshenasi.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TAvarezKarshenasi.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezKarshenasi.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezKarshenasi_KeyUp);
             // labelX27
@@ -231,10 +231,10 @@ namespace Bravara
             this.TAvarezAtash.Location = new System.Drawing.Point(387, 240);
             this.TAvarezAtash.MaxLength = 15;
             this.TAvarezAtash.Name = "TAvarezAtash";
-            this.TAvarezAtash.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TAvarezAtash.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TAvarezAtash.Size = new System.Drawing.Size(114, 20);
             this.TAvarezAtash.TabIndex = 25;
-            this.TAvarezAtash.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TAvarezAtash.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TAvarezAtash.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezAtash.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezAtash_KeyUp);
             // labelX16
@@ -254,10 +254,10 @@ namespace Bravara
             this.TAvarezFazayeSabz.Location = new System.Drawing.Point(787, 238);
             this.TAvarezFazayeSabz.MaxLength = 15;
             this.TAvarezFazayeSabz.Name = "TAvarezFazayeSabz";
-            this.TAvarezFazayeSabz.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TAvarezFazayeSabz.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TAvarezFazayeSabz.Size = new System.Drawing.Size(98, 20);
             this.TAvarezFazayeSabz.TabIndex = 24;
-            this.TAvarezFazayeSabz.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TAvarezFazayeSabz.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TAvarezFazayeSabz.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezFazayeSabz.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TAvarezFazayeSabz_KeyUp);
             // labelX19
@@ -315,10 +315,10 @@ namespace Bravara
             this.MohatPay.Location = new System.Drawing.Point(10, 33);
             this.MohatPay.MaxLength = 10;
             this.MohatPay.Name = "MohatPay";
-            this.MohatPay.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.MohatPay.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.MohatPay.Size = new System.Drawing.Size(90, 20);
             this.MohatPay.TabIndex = 5;
-            this.MohatPay.TypeAll = FensaroTextbox.TypeAll.Shamsidate;
+            this.MohatPay.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.MohatPay.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX26
             this.labelX26.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -337,11 +337,11 @@ namespace Bravara
             this.TId2.Location = new System.Drawing.Point(677, 188);
             this.TId2.MaxLength = 9;
             this.TId2.Name = "TId2";
-            this.TId2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TId2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TId2.ShortcutsEnabled = false;
             this.TId2.Size = new System.Drawing.Size(30, 20);
             this.TId2.TabIndex = 0;
-            this.TId2.TypeAll = FensaroTextbox.TypeAll.Numeric;
+            this.TId2.TypeAll = fensaro.TypeAll.Numeric;
             this.TId2.Visible = false;
             this.TId2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId2.TextChanged += new System.EventHandler(this.TId2_TextChanged_1);
@@ -446,10 +446,10 @@ namespace Bravara
             this.TMabkol2.Location = new System.Drawing.Point(9, 266);
             this.TMabkol2.MaxLength = 15;
             this.TMabkol2.Name = "TMabkol2";
-            this.TMabkol2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabkol2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabkol2.Size = new System.Drawing.Size(239, 20);
             this.TMabkol2.TabIndex = 0;
-            this.TMabkol2.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TMabkol2.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TMabkol2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // labelX9
             this.labelX9.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -469,10 +469,10 @@ namespace Bravara
             this.TMT2.Location = new System.Drawing.Point(387, 266);
             this.TMT2.MaxLength = 15;
             this.TMT2.Name = "TMT2";
-            this.TMT2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMT2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMT2.Size = new System.Drawing.Size(106, 20);
             this.TMT2.TabIndex = 29;
-            this.TMT2.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TMT2.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TMT2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT2.WatermarkText = "مبلغ";
             this.TMT2.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMT2_KeyPress);
@@ -486,10 +486,10 @@ namespace Bravara
             this.TDT2.Location = new System.Drawing.Point(492, 266);
             this.TDT2.MaxLength = 5;
             this.TDT2.Name = "TDT2";
-            this.TDT2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TDT2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TDT2.Size = new System.Drawing.Size(50, 20);
             this.TDT2.TabIndex = 28;
-            this.TDT2.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TDT2.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TDT2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT2.WatermarkText = "درصد";
             this.TDT2.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDT2_KeyPress);
@@ -511,10 +511,10 @@ namespace Bravara
             this.TMabAvarez2.Location = new System.Drawing.Point(789, 266);
             this.TMabAvarez2.MaxLength = 15;
             this.TMabAvarez2.Name = "TMabAvarez2";
-            this.TMabAvarez2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TMabAvarez2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TMabAvarez2.Size = new System.Drawing.Size(96, 20);
             this.TMabAvarez2.TabIndex = 27;
-            this.TMabAvarez2.TypeAll = FensaroTextbox.TypeAll.PoolFormat;
+            this.TMabAvarez2.TypeAll = fensaro.TypeAll.PoolFormat;
             this.TMabAvarez2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabAvarez2.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabAvarez2_KeyUp);
             // labelX14
@@ -534,10 +534,10 @@ namespace Bravara
             this.TDate2.Location = new System.Drawing.Point(159, 33);
             this.TDate2.MaxLength = 10;
             this.TDate2.Name = "TDate2";
-            this.TDate2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.TDate2.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.TDate2.Size = new System.Drawing.Size(92, 20);
             this.TDate2.TabIndex = 4;
-            this.TDate2.TypeAll = FensaroTextbox.TypeAll.Shamsidate;
+            this.TDate2.TypeAll = fensaro.TypeAll.ShamsiDate;
             this.TDate2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDate2.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TDate2_KeyUp);
             // labelX15
@@ -557,10 +557,10 @@ namespace Bravara
             this.TSharh2.Location = new System.Drawing.Point(9, 292);
             this.TSharh2.MaxLength = 200;
             this.TSharh2.Name = "TSharh2";
-            this.TSharh2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Adi;
+            this.TSharh2.NoeEjbariAll = fensaro.NoeEjbariAll.Adi;
             this.TSharh2.Size = new System.Drawing.Size(876, 20);
             this.TSharh2.TabIndex = 30;
-            this.TSharh2.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TSharh2.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TSharh2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh2.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh2_KeyDown);
             // labelX18
@@ -589,11 +589,11 @@ namespace Bravara
             this.TNameShakhash2.Location = new System.Drawing.Point(10, 7);
             this.TNameShakhash2.MaxLength = 150;
             this.TNameShakhash2.Name = "TNameShakhash2";
-            this.TNameShakhash2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Edad;
+            this.TNameShakhash2.NoeEjbariAll = fensaro.NoeEjbariAll.Edad;
             this.TNameShakhash2.ReadOnly = true;
             this.TNameShakhash2.Size = new System.Drawing.Size(241, 20);
             this.TNameShakhash2.TabIndex = 2;
-            this.TNameShakhash2.TypeAll = FensaroTextbox.TypeAll.FarsiAddad;
+            this.TNameShakhash2.TypeAll = fensaro.TypeAll.FarsiAddad;
             this.TNameShakhash2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash2.WatermarkText = "انتخاب با F1";
             this.TNameShakhash2.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNameShakhash2_KeyDown_1);

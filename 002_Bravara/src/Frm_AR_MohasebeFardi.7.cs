@@ -4,7 +4,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using Fensaro;
-using FensaroTextbox;
+using fensaro;
 using System.Data.OleDb;
 using Janus.Windows.GridEX;
 using System.Runtime.Serialization.Json;

@@ -249,10 +249,10 @@ namespace Bravara
             this.TMahT.Location = new System.Drawing.Point(498, 40);
             this.TMahT.MaxLength = 150;
             this.TMahT.Name = "TMahT";
-            this.TMahT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMahT.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMahT.Size = new System.Drawing.Size(105, 20);
             this.TMahT.TabIndex = 4;
-            this.TMahT.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TMahT.TypeAll = fensaro.TypeAll.Persian;
             this.TMahT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX24
@@ -304,10 +304,10 @@ namespace Bravara
             this.TMabGT.Location = new System.Drawing.Point(380, 267);
             this.TMabGT.MaxLength = 15;
             this.TMabGT.Name = "TMabGT";
-            this.TMabGT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabGT.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabGT.Size = new System.Drawing.Size(98, 20);
             this.TMabGT.TabIndex = 26;
-            this.TMabGT.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TMabGT.TypeAll = fensaro.TypeAll.Decimal;
             this.TMabGT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // TZaribGT
             this.TZaribGT.Anchor = System.Windows.Forms.AnchorStyles.None;
@@ -317,11 +317,11 @@ namespace Bravara
             this.TZaribGT.Location = new System.Drawing.Point(757, 267);
             this.TZaribGT.MaxLength = 2;
             this.TZaribGT.Name = "TZaribGT";
-            this.TZaribGT.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TZaribGT.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TZaribGT.Size = new System.Drawing.Size(105, 20);
             this.TZaribGT.TabIndex = 25;
             this.TZaribGT.Text = "2";
-            this.TZaribGT.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TZaribGT.TypeAll = fensaro.TypeAll.number;
             this.TZaribGT.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TZaribGT.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TZaribGT_KeyPress);
             this.TZaribGT.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TZaribGT_KeyUp);
@@ -334,10 +334,10 @@ namespace Bravara
             this.TDateTTa.Location = new System.Drawing.Point(7, 30);
             this.TDateTTa.MaxLength = 10;
             this.TDateTTa.Name = "TDateTTa";
-            this.TDateTTa.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TDateTTa.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TDateTTa.Size = new System.Drawing.Size(83, 20);
             this.TDateTTa.TabIndex = 6;
-            this.TDateTTa.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateTTa.TypeAll = fensaro.TypeAll.Date;
             this.TDateTTa.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDateTTa.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TDateTTa_KeyUp);
 
@@ -369,10 +369,10 @@ namespace Bravara
             this.TDateTAs.Location = new System.Drawing.Point(161, 30);
             this.TDateTAs.MaxLength = 10;
             this.TDateTAs.Name = "TDateTAs";
-            this.TDateTAs.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TDateTAs.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TDateTAs.Size = new System.Drawing.Size(99, 20);
             this.TDateTAs.TabIndex = 5;
-            this.TDateTAs.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateTAs.TypeAll = fensaro.TypeAll.Date;
             this.TDateTAs.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDateTAs.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TDateTAs_KeyUp);
 
@@ -384,11 +384,11 @@ namespace Bravara
             this.TShSabti1.Location = new System.Drawing.Point(498, 14);
             this.TShSabti1.MaxLength = 150;
             this.TShSabti1.Name = "TShSabti1";
-            this.TShSabti1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TShSabti1.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TShSabti1.ReadOnly = true;
             this.TShSabti1.Size = new System.Drawing.Size(392, 20);
             this.TShSabti1.TabIndex = 1;
-            this.TShSabti1.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TShSabti1.TypeAll = fensaro.TypeAll.Persian;
             this.TShSabti1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TShSabti1.WatermarkText = "انتخاب با F1";
             this.TShSabti1.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TShSabti1_KeyDown);
@@ -421,10 +421,10 @@ namespace Bravara
             this.MohatPay2.Location = new System.Drawing.Point(7, 57);
             this.MohatPay2.MaxLength = 10;
             this.MohatPay2.Name = "MohatPay2";
-            this.MohatPay2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.MohatPay2.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.MohatPay2.Size = new System.Drawing.Size(83, 20);
             this.MohatPay2.TabIndex = 9;
-            this.MohatPay2.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay2.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX51
@@ -445,11 +445,11 @@ namespace Bravara
             this.TNameShakhash3.Location = new System.Drawing.Point(7, 4);
             this.TNameShakhash3.MaxLength = 150;
             this.TNameShakhash3.Name = "TNameShakhash3";
-            this.TNameShakhash3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TNameShakhash3.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TNameShakhash3.ReadOnly = true;
             this.TNameShakhash3.Size = new System.Drawing.Size(253, 20);
             this.TNameShakhash3.TabIndex = 2;
-            this.TNameShakhash3.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TNameShakhash3.TypeAll = fensaro.TypeAll.Persian;
             this.TNameShakhash3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash3.WatermarkText = "انتخاب با F1";
             this.TNameShakhash3.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNameShakhash3_KeyDown);
@@ -462,10 +462,10 @@ namespace Bravara
             this.TArzeMabar2.Location = new System.Drawing.Point(498, 92);
             this.TArzeMabar2.MaxLength = 9;
             this.TArzeMabar2.Name = "TArzeMabar2";
-            this.TArzeMabar2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TArzeMabar2.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TArzeMabar2.Size = new System.Drawing.Size(105, 20);
             this.TArzeMabar2.TabIndex = 11;
-            this.TArzeMabar2.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TArzeMabar2.TypeAll = fensaro.TypeAll.Persian;
             this.TArzeMabar2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TArzeMabar2.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TArzeMabar2_KeyPress);
 
@@ -487,10 +487,10 @@ namespace Bravara
             this.TMasahatK2.Location = new System.Drawing.Point(785, 92);
             this.TMasahatK2.MaxLength = 9;
             this.TMasahatK2.Name = "TMasahatK2";
-            this.TMasahatK2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TMasahatK2.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TMasahatK2.Size = new System.Drawing.Size(105, 20);
             this.TMasahatK2.TabIndex = 10;
-            this.TMasahatK2.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TMasahatK2.TypeAll = fensaro.TypeAll.Persian;
             this.TMasahatK2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasahatK2.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatK2_KeyPress);
 
@@ -513,10 +513,10 @@ namespace Bravara
             this.TSumAvarez2.Location = new System.Drawing.Point(7, 244);
             this.TSumAvarez2.MaxLength = 15;
             this.TSumAvarez2.Name = "TSumAvarez2";
-            this.TSumAvarez2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSumAvarez2.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSumAvarez2.Size = new System.Drawing.Size(219, 20);
             this.TSumAvarez2.TabIndex = 423;
-            this.TSumAvarez2.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TSumAvarez2.TypeAll = fensaro.TypeAll.Decimal;
             this.TSumAvarez2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX54
@@ -538,10 +538,10 @@ namespace Bravara
             this.TDT3.Location = new System.Drawing.Point(477, 293);
             this.TDT3.MaxLength = 5;
             this.TDT3.Name = "TDT3";
-            this.TDT3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TDT3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TDT3.Size = new System.Drawing.Size(42, 20);
             this.TDT3.TabIndex = 28;
-            this.TDT3.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TDT3.TypeAll = fensaro.TypeAll.Persian;
             this.TDT3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT3.WatermarkText = "درصد";
             this.TDT3.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDT3_KeyPress);
@@ -566,10 +566,10 @@ namespace Bravara
             this.TMabkol3.Location = new System.Drawing.Point(7, 296);
             this.TMabkol3.MaxLength = 15;
             this.TMabkol3.Name = "TMabkol3";
-            this.TMabkol3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabkol3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabkol3.Size = new System.Drawing.Size(219, 20);
             this.TMabkol3.TabIndex = 418;
-            this.TMabkol3.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TMabkol3.TypeAll = fensaro.TypeAll.Decimal;
             this.TMabkol3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX57
@@ -591,10 +591,10 @@ namespace Bravara
             this.TMT3.Location = new System.Drawing.Point(380, 293);
             this.TMT3.MaxLength = 15;
             this.TMT3.Name = "TMT3";
-            this.TMT3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMT3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMT3.Size = new System.Drawing.Size(98, 20);
             this.TMT3.TabIndex = 29;
-            this.TMT3.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TMT3.TypeAll = fensaro.TypeAll.Decimal;
             this.TMT3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT3.WatermarkText = "مبلغ";
             this.TMT3.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMT3_KeyPress);
@@ -632,10 +632,10 @@ namespace Bravara
             this.TMabAvarez3.Location = new System.Drawing.Point(758, 293);
             this.TMabAvarez3.MaxLength = 15;
             this.TMabAvarez3.Name = "TMabAvarez3";
-            this.TMabAvarez3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TMabAvarez3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TMabAvarez3.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez3.TabIndex = 413;
-            this.TMabAvarez3.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TMabAvarez3.TypeAll = fensaro.TypeAll.Decimal;
             this.TMabAvarez3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // TAvarezKarshenasi2
@@ -646,10 +646,10 @@ namespace Bravara
             this.TAvarezKarshenasi2.Location = new System.Drawing.Point(7, 270);
             this.TAvarezKarshenasi2.MaxLength = 15;
             this.TAvarezKarshenasi2.Name = "TAvarezKarshenasi2";
-            this.TAvarezKarshenasi2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TAvarezKarshenasi2.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TAvarezKarshenasi2.Size = new System.Drawing.Size(219, 20);
             this.TAvarezKarshenasi2.TabIndex = 27;
-            this.TAvarezKarshenasi2.TypeAll = FensaroTextbox.TypeAll.Decimal;
+            this.TAvarezKarshenasi2.TypeAll = fensaro.TypeAll.Decimal;
             this.TAvarezKarshenasi2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX59
@@ -786,10 +786,10 @@ namespace Bravara
             this.TSharh3.Location = new System.Drawing.Point(7, 319);
             this.TSharh3.MaxLength = 150;
             this.TSharh3.Name = "TSharh3";
-            this.TSharh3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TSharh3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TSharh3.Size = new System.Drawing.Size(855, 20);
             this.TSharh3.TabIndex = 30;
-            this.TSharh3.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.TSharh3.TypeAll = fensaro.TypeAll.Persian;
             this.TSharh3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX97
@@ -820,10 +820,10 @@ namespace Bravara
             this.TDate3.Location = new System.Drawing.Point(161, 56);
             this.TDate3.MaxLength = 10;
             this.TDate3.Name = "TDate3";
-            this.TDate3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotEmpty;
+            this.TDate3.NoeEjbariAll = fensaro.NoeEjbariAll.NotEmpty;
             this.TDate3.Size = new System.Drawing.Size(99, 20);
             this.TDate3.TabIndex = 8;
-            this.TDate3.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate3.TypeAll = fensaro.TypeAll.Date;
             this.TDate3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 
             // labelX101
@@ -844,11 +844,11 @@ namespace Bravara
             this.IdAv.Location = new System.Drawing.Point(785, 40);
             this.IdAv.MaxLength = 150;
             this.IdAv.Name = "IdAv";
-            this.IdAv.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.IdAv.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.IdAv.ReadOnly = true;
             this.IdAv.Size = new System.Drawing.Size(105, 20);
             this.IdAv.TabIndex = 3;
-            this.IdAv.TypeAll = FensaroTextbox.TypeAll.Persian;
+            this.IdAv.TypeAll = fensaro.TypeAll.Persian;
             this.IdAv.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.IdAv.WatermarkText = "انتخاب با F1";
             this.IdAv.KeyDown += new System.Windows.Forms.KeyEventHandler(this.IdAv_KeyDown);
@@ -861,11 +861,11 @@ namespace Bravara
             this.TId3.Location = new System.Drawing.Point(250, 219);
             this.TId3.MaxLength = 9;
             this.TId3.Name = "TId3";
-            this.TId3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.None;
+            this.TId3.NoeEjbariAll = fensaro.NoeEjbariAll.None;
             this.TId3.ShortcutsEnabled = false;
             this.TId3.Size = new System.Drawing.Size(30, 20);
             this.TId3.TabIndex = 0;
-            this.TId3.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId3.TypeAll = fensaro.TypeAll.number;
             this.TId3.Visible = false;
             this.TId3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId3.TextChanged += new System.EventHandler(this.TId3_TextChanged);

@@ -508,10 +508,10 @@ namespace Bravara
             this.TMabTajdid.Location = new System.Drawing.Point(379, 273);
             this.TMabTajdid.MaxLength = 15;
             this.TMabTajdid.Name = "TMabTajdid";
-            this.TMabTajdid.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TMabTajdid.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TMabTajdid.Size = new System.Drawing.Size(105, 20);
             this.TMabTajdid.TabIndex = 27;
-            this.TMabTajdid.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMabTajdid.TypeAll = fensaro.TypeAll.Price;
             this.TMabTajdid.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMabTajdid.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TMabTajdid_KeyUp);
             // 
@@ -524,11 +524,11 @@ namespace Bravara
             this.TzaribTazdid.Location = new System.Drawing.Point(784, 273);
             this.TzaribTazdid.MaxLength = 3;
             this.TzaribTazdid.Name = "TzaribTazdid";
-            this.TzaribTazdid.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TzaribTazdid.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TzaribTazdid.Size = new System.Drawing.Size(105, 20);
             this.TzaribTazdid.TabIndex = 26;
             this.TzaribTazdid.Text = "10";
-            this.TzaribTazdid.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TzaribTazdid.TypeAll = fensaro.TypeAll.number;
             this.TzaribTazdid.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TzaribTazdid.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TzaribTazdid_KeyPress);
             this.TzaribTazdid.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TzaribTazdid_KeyUp);
@@ -542,10 +542,10 @@ namespace Bravara
             this.TAvarezKarshenasi3.Location = new System.Drawing.Point(11, 274);
             this.TAvarezKarshenasi3.MaxLength = 15;
             this.TAvarezKarshenasi3.Name = "TAvarezKarshenasi3";
-            this.TAvarezKarshenasi3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TAvarezKarshenasi3.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TAvarezKarshenasi3.Size = new System.Drawing.Size(219, 20);
             this.TAvarezKarshenasi3.TabIndex = 28;
-            this.TAvarezKarshenasi3.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TAvarezKarshenasi3.TypeAll = fensaro.TypeAll.Price;
             this.TAvarezKarshenasi3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX113
@@ -568,10 +568,10 @@ namespace Bravara
             this.MohatPay3.Location = new System.Drawing.Point(11, 39);
             this.MohatPay3.MaxLength = 10;
             this.MohatPay3.Name = "MohatPay3";
-            this.MohatPay3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Required;
+            this.MohatPay3.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.MohatPay3.Size = new System.Drawing.Size(81, 20);
             this.MohatPay3.TabIndex = 5;
-            this.MohatPay3.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.MohatPay3.TypeAll = fensaro.TypeAll.Date;
             this.MohatPay3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX85
@@ -594,11 +594,11 @@ namespace Bravara
             this.TNameShakhash4.Location = new System.Drawing.Point(11, 13);
             this.TNameShakhash4.MaxLength = 150;
             this.TNameShakhash4.Name = "TNameShakhash4";
-            this.TNameShakhash4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Required;
+            this.TNameShakhash4.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.TNameShakhash4.ReadOnly = true;
             this.TNameShakhash4.Size = new System.Drawing.Size(246, 20);
             this.TNameShakhash4.TabIndex = 2;
-            this.TNameShakhash4.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TNameShakhash4.TypeAll = fensaro.TypeAll.Text;
             this.TNameShakhash4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNameShakhash4.WatermarkText = "انتخاب با F1";
             this.TNameShakhash4.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNameShakhash4_KeyDown);
@@ -612,10 +612,10 @@ namespace Bravara
             this.TArzeMabar3.Location = new System.Drawing.Point(478, 65);
             this.TArzeMabar3.MaxLength = 9;
             this.TArzeMabar3.Name = "TArzeMabar3";
-            this.TArzeMabar3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Required;
+            this.TArzeMabar3.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.TArzeMabar3.Size = new System.Drawing.Size(109, 20);
             this.TArzeMabar3.TabIndex = 7;
-            this.TArzeMabar3.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TArzeMabar3.TypeAll = fensaro.TypeAll.Text;
             this.TArzeMabar3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TArzeMabar3.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TArzeMabar3_KeyPress);
             // 
@@ -639,10 +639,10 @@ namespace Bravara
             this.TMasahatK3.Location = new System.Drawing.Point(765, 65);
             this.TMasahatK3.MaxLength = 9;
             this.TMasahatK3.Name = "TMasahatK3";
-            this.TMasahatK3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Required;
+            this.TMasahatK3.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.TMasahatK3.Size = new System.Drawing.Size(115, 20);
             this.TMasahatK3.TabIndex = 6;
-            this.TMasahatK3.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TMasahatK3.TypeAll = fensaro.TypeAll.Text;
             this.TMasahatK3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasahatK3.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMasahatK3_KeyPress);
             // 
@@ -666,10 +666,10 @@ namespace Bravara
             this.TSumAvarez3.Location = new System.Drawing.Point(11, 222);
             this.TSumAvarez3.MaxLength = 15;
             this.TSumAvarez3.Name = "TSumAvarez3";
-            this.TSumAvarez3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TSumAvarez3.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TSumAvarez3.Size = new System.Drawing.Size(219, 20);
             this.TSumAvarez3.TabIndex = 20;
-            this.TSumAvarez3.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TSumAvarez3.TypeAll = fensaro.TypeAll.Price;
             this.TSumAvarez3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSumAvarez3.TextChanged += new System.EventHandler(this.TSumAvarez3_TextChanged);
             // 
@@ -694,10 +694,10 @@ namespace Bravara
             this.TDT4.Location = new System.Drawing.Point(483, 299);
             this.TDT4.MaxLength = 5;
             this.TDT4.Name = "TDT4";
-            this.TDT4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TDT4.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TDT4.Size = new System.Drawing.Size(42, 20);
             this.TDT4.TabIndex = 31;
-            this.TDT4.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDT4.TypeAll = fensaro.TypeAll.Text;
             this.TDT4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TDT4.WatermarkText = "درصد";
             this.TDT4.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TDT4_KeyPress);
@@ -723,10 +723,10 @@ namespace Bravara
             this.TMabkol4.Location = new System.Drawing.Point(11, 300);
             this.TMabkol4.MaxLength = 15;
             this.TMabkol4.Name = "TMabkol4";
-            this.TMabkol4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TMabkol4.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TMabkol4.Size = new System.Drawing.Size(219, 20);
             this.TMabkol4.TabIndex = 33;
-            this.TMabkol4.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMabkol4.TypeAll = fensaro.TypeAll.Price;
             this.TMabkol4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX91
@@ -750,10 +750,10 @@ namespace Bravara
             this.TMT4.Location = new System.Drawing.Point(379, 299);
             this.TMT4.MaxLength = 15;
             this.TMT4.Name = "TMT4";
-            this.TMT4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TMT4.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TMT4.Size = new System.Drawing.Size(105, 20);
             this.TMT4.TabIndex = 32;
-            this.TMT4.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMT4.TypeAll = fensaro.TypeAll.Price;
             this.TMT4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMT4.WatermarkText = "مبلغ";
             this.TMT4.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.TMT4_KeyPress);
@@ -792,10 +792,10 @@ namespace Bravara
             this.TMabAvarez4.Location = new System.Drawing.Point(784, 300);
             this.TMabAvarez4.MaxLength = 15;
             this.TMabAvarez4.Name = "TMabAvarez4";
-            this.TMabAvarez4.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TMabAvarez4.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TMabAvarez4.Size = new System.Drawing.Size(105, 20);
             this.TMabAvarez4.TabIndex = 29;
-            this.TMabAvarez4.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TMabAvarez4.TypeAll = fensaro.TypeAll.Price;
             this.TMabAvarez4.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // textboxX_Fensaro80
@@ -808,10 +808,10 @@ namespace Bravara
             this.textboxX_Fensaro80.Location = new System.Drawing.Point(11, 248);
             this.textboxX_Fensaro80.MaxLength = 15;
             this.textboxX_Fensaro80.Name = "textboxX_Fensaro80";
-            this.textboxX_Fensaro80.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.textboxX_Fensaro80.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.textboxX_Fensaro80.Size = new System.Drawing.Size(219, 20);
             this.textboxX_Fensaro80.TabIndex = 23;
-            this.textboxX_Fensaro80.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.textboxX_Fensaro80.TypeAll = fensaro.TypeAll.Price;
             this.textboxX_Fensaro80.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX93
@@ -834,10 +834,10 @@ namespace Bravara
             this.TAvarezAtash3.Location = new System.Drawing.Point(379, 247);
             this.TAvarezAtash3.MaxLength = 15;
             this.TAvarezAtash3.Name = "TAvarezAtash3";
-            this.TAvarezAtash3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TAvarezAtash3.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TAvarezAtash3.Size = new System.Drawing.Size(105, 20);
             this.TAvarezAtash3.TabIndex = 25;
-            this.TAvarezAtash3.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TAvarezAtash3.TypeAll = fensaro.TypeAll.Price;
             this.TAvarezAtash3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezAtash3.TextChanged += new System.EventHandler(this.TAvarezAtash3_TextChanged);
             // 
@@ -861,10 +861,10 @@ namespace Bravara
             this.TAvarezFazayeSabz3.Location = new System.Drawing.Point(784, 244);
             this.TAvarezFazayeSabz3.MaxLength = 15;
             this.TAvarezFazayeSabz3.Name = "TAvarezFazayeSabz3";
-            this.TAvarezFazayeSabz3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TAvarezFazayeSabz3.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TAvarezFazayeSabz3.Size = new System.Drawing.Size(105, 20);
             this.TAvarezFazayeSabz3.TabIndex = 21;
-            this.TAvarezFazayeSabz3.TypeAll = FensaroTextbox.TypeAll.Price;
+            this.TAvarezFazayeSabz3.TypeAll = fensaro.TypeAll.Price;
             this.TAvarezFazayeSabz3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAvarezFazayeSabz3.TextChanged += new System.EventHandler(this.TAvarezFazayeSabz3_TextChanged);
             // 

@@ -34,8 +34,8 @@ namespace Bravara
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
             this.labelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TTadate = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TAzdate = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TTadate = new fensaro.TextboxX_fensaroAll();
+            this.TAzdate = new fensaro.TextboxX_fensaroAll();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.ContextMenuStrip1 = new System.Windows.Forms.ContextMenuStrip(this.components);
             this.ToolStripSeparator6 = new System.Windows.Forms.ToolStripSeparator();
@@ -121,10 +121,10 @@ namespace Bravara
             this.TTadate.Location = new System.Drawing.Point(696, 3);
             this.TTadate.MaxLength = 10;
             this.TTadate.Name = "TTadate";
-            this.TTadate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Any;
+            this.TTadate.NoeEjbariAll = fensaro.NoeEjbariAll.Any;
             this.TTadate.Size = new System.Drawing.Size(94, 20);
             this.TTadate.TabIndex = 226;
-            this.TTadate.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TTadate.TypeAll = fensaro.TypeAll.Date;
             this.TTadate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TTadate.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TTadate_KeyDown);
             // 
@@ -140,10 +140,10 @@ namespace Bravara
             this.TAzdate.Location = new System.Drawing.Point(848, 3);
             this.TAzdate.MaxLength = 10;
             this.TAzdate.Name = "TAzdate";
-            this.TAzdate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Any;
+            this.TAzdate.NoeEjbariAll = fensaro.NoeEjbariAll.Any;
             this.TAzdate.Size = new System.Drawing.Size(94, 20);
             this.TAzdate.TabIndex = 177;
-            this.TAzdate.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TAzdate.TypeAll = fensaro.TypeAll.Date;
             this.TAzdate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Dg
@@ -330,8 +330,8 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripMenuItem ToolStripMenuItem1;
         private System.Windows.Forms.ToolStripSeparator toolStripSeparator1;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
-        internal FensaroTextbox.TextboxX_fensaroAll TAzdate;
-        internal FensaroTextbox.TextboxX_fensaroAll TTadate;
+        internal fensaro.TextboxX_fensaroAll TAzdate;
+        internal fensaro.TextboxX_fensaroAll TTadate;
         internal DevComponents.DotNetBar.LabelX labelX2;
         internal DevComponents.DotNetBar.LabelX labelX1;
     }

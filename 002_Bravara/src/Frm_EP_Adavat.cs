@@ -17,7 +17,7 @@ using Janus.Windows.GridEX;
 using Janus.Windows.GridEX.EditControls;
 using Janus.Windows.UI;
 using Janus.Windows.UI.Dock;
-using FensaroTextbox;
+using fensaro;
 using CrystalDecisions.CrystalReports.Engine;
 using Bravara;
 
@@ -275,7 +275,7 @@ namespace Bravara
             TId.ShortcutsEnabled = false;
             TId.Size = new Size(168, 20);
             TId.TabIndex = 1;
-            TId.TypeAll = TypeAll.Number;
+            TId.TypeAll = TypeAll.number;
             TId.WatermarkBehavior = eWatermarkBehavior.HideNonEmpty;
             TId.TextChanged += new EventHandler(TId_TextChanged);
             // 

@@ -20,17 +20,17 @@ namespace Bravara
             Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-            this.TDeh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDeh = new fensaro.TextboxX_fensaroAll();
             this.LDeh = new DevComponents.DotNetBar.LabelX();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.tabControl1 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel1 = new DevComponents.DotNetBar.TabControlPanel();
             this.groupBox2 = new System.Windows.Forms.GroupBox();
-            this.TShomare3 = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TShomare2 = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TShomare1 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TShomare3 = new fensaro.TextboxX_fensaroAll();
+            this.TShomare2 = new fensaro.TextboxX_fensaroAll();
+            this.TShomare1 = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
             this.CoSukht = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.ComboItem2 = new DevComponents.Editors.ComboItem();
             this.comboItem6 = new DevComponents.Editors.ComboItem();
@@ -41,20 +41,20 @@ namespace Bravara
             this.comboItem5 = new DevComponents.Editors.ComboItem();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
-            this.TDate = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDate = new fensaro.TextboxX_fensaroAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.TNoe = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TNoe = new fensaro.TextboxX_fensaroAll();
             this.groupBox1 = new System.Windows.Forms.GroupBox();
-            this.TCodeMelli = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TCodeMelli = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TLastName = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TLastName = new fensaro.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
             this.ChGheyreFaal = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -126,12 +126,12 @@ namespace Bravara
             this.TDeh.Location = new System.Drawing.Point(553, 1);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 256;
-            this.TDeh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TDeh.TypeAll = fensaro.TypeAll.Text;
             this.TDeh.WatermarkText = "انتخاب با F1";
             this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
             // 
@@ -242,12 +242,12 @@ namespace Bravara
             this.TShomare3.Location = new System.Drawing.Point(519, 38);
             this.TShomare3.MaxLength = 3;
             this.TShomare3.Name = "TShomare3";
-            this.TShomare3.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TShomare3.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TShomare3.RightToLeft = System.Windows.Forms.RightToLeft.Yes;
             this.TShomare3.Size = new System.Drawing.Size(94, 20);
             this.TShomare3.TabIndex = 8;
             this.TShomare3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
-            this.TShomare3.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TShomare3.TypeAll = fensaro.TypeAll.number;
             this.TShomare3.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShomare2
@@ -259,12 +259,12 @@ namespace Bravara
             this.TShomare2.Location = new System.Drawing.Point(612, 38);
             this.TShomare2.MaxLength = 1;
             this.TShomare2.Name = "TShomare2";
-            this.TShomare2.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TShomare2.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TShomare2.RightToLeft = System.Windows.Forms.RightToLeft.Yes;
             this.TShomare2.Size = new System.Drawing.Size(31, 20);
             this.TShomare2.TabIndex = 7;
             this.TShomare2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
-            this.TShomare2.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TShomare2.TypeAll = fensaro.TypeAll.Text;
             this.TShomare2.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShomare1
@@ -276,12 +276,12 @@ namespace Bravara
             this.TShomare1.Location = new System.Drawing.Point(641, 38);
             this.TShomare1.MaxLength = 2;
             this.TShomare1.Name = "TShomare1";
-            this.TShomare1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TShomare1.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TShomare1.RightToLeft = System.Windows.Forms.RightToLeft.Yes;
             this.TShomare1.Size = new System.Drawing.Size(44, 20);
             this.TShomare1.TabIndex = 6;
             this.TShomare1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
-            this.TShomare1.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TShomare1.TypeAll = fensaro.TypeAll.number;
             this.TShomare1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX5
@@ -304,10 +304,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(31, 38);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TSharh.Size = new System.Drawing.Size(426, 20);
             this.TSharh.TabIndex = 9;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharh.TypeAll = fensaro.TypeAll.Text;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -407,10 +407,10 @@ namespace Bravara
             this.TDate.Location = new System.Drawing.Point(31, 12);
             this.TDate.MaxLength = 10;
             this.TDate.Name = "TDate";
-            this.TDate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TDate.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TDate.Size = new System.Drawing.Size(167, 20);
             this.TDate.TabIndex = 5;
-            this.TDate.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate.TypeAll = fensaro.TypeAll.Date;
             this.TDate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX4
@@ -444,10 +444,10 @@ namespace Bravara
             this.TNoe.Location = new System.Drawing.Point(518, 12);
             this.TNoe.MaxLength = 200;
             this.TNoe.Name = "TNoe";
-            this.TNoe.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TNoe.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TNoe.Size = new System.Drawing.Size(167, 20);
             this.TNoe.TabIndex = 3;
-            this.TNoe.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TNoe.TypeAll = fensaro.TypeAll.Text;
             this.TNoe.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNoe.WatermarkText = "انتخاب با F1";
             this.TNoe.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNoe_KeyDown);
@@ -481,10 +481,10 @@ namespace Bravara
             this.TCodeMelli.Location = new System.Drawing.Point(31, 13);
             this.TCodeMelli.MaxLength = 10;
             this.TCodeMelli.Name = "TCodeMelli";
-            this.TCodeMelli.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TCodeMelli.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TCodeMelli.Size = new System.Drawing.Size(167, 20);
             this.TCodeMelli.TabIndex = 72;
-            this.TCodeMelli.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TCodeMelli.TypeAll = fensaro.TypeAll.number;
             this.TCodeMelli.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX6
@@ -529,10 +529,10 @@ namespace Bravara
             this.TLastName.Location = new System.Drawing.Point(518, 13);
             this.TLastName.MaxLength = 150;
             this.TLastName.Name = "TLastName";
-            this.TLastName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TLastName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TLastName.Size = new System.Drawing.Size(167, 20);
             this.TLastName.TabIndex = 2;
-            this.TLastName.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TLastName.TypeAll = fensaro.TypeAll.Text;
             this.TLastName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TLastName.WatermarkText = "انتخاب با F1";
             this.TLastName.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TLastName_KeyDown);
@@ -549,10 +549,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(290, 13);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
             this.TName.Size = new System.Drawing.Size(167, 20);
             this.TName.TabIndex = 70;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TName.TypeAll = fensaro.TypeAll.Text;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // LabelX1
@@ -587,11 +587,11 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(833, 15);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(137, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId.TypeAll = fensaro.TypeAll.number;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -777,9 +777,9 @@ namespace Bravara
         private DevComponents.DotNetBar.TabControl tabControl1;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
         private System.Windows.Forms.GroupBox groupBox2;
-        internal FensaroTextbox.TextboxX_fensaroAll TShomare1;
+        internal fensaro.TextboxX_fensaroAll TShomare1;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal DevComponents.DotNetBar.Controls.ComboBoxEx CoSukht;
         internal DevComponents.Editors.ComboItem ComboItem2;
         internal DevComponents.Editors.ComboItem comboItem6;
@@ -790,27 +790,27 @@ namespace Bravara
         internal DevComponents.Editors.ComboItem comboItem5;
         internal DevComponents.DotNetBar.LabelX labelX9;
         internal DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll TDate;
+        internal fensaro.TextboxX_fensaroAll TDate;
         internal DevComponents.DotNetBar.LabelX labelX4;
         internal DevComponents.DotNetBar.LabelX labelX7;
-        internal FensaroTextbox.TextboxX_fensaroAll TNoe;
+        internal fensaro.TextboxX_fensaroAll TNoe;
         private System.Windows.Forms.GroupBox groupBox1;
-        internal FensaroTextbox.TextboxX_fensaroAll TCodeMelli;
+        internal fensaro.TextboxX_fensaroAll TCodeMelli;
         internal DevComponents.DotNetBar.LabelX labelX6;
         internal DevComponents.DotNetBar.LabelX labelX3;
         internal DevComponents.DotNetBar.LabelX LabelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TLastName;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TLastName;
+        internal fensaro.TextboxX_fensaroAll TName;
         internal DevComponents.DotNetBar.LabelX LabelX1;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChGheyreFaal;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TId;
         private DevComponents.DotNetBar.TabItem tabItem1;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         internal System.Windows.Forms.ToolStripButton toolStripButton1;
-        internal FensaroTextbox.TextboxX_fensaroAll TDeh;
+        internal fensaro.TextboxX_fensaroAll TDeh;
         internal DevComponents.DotNetBar.LabelX LDeh;
         internal DevComponents.DotNetBar.ButtonX ButtonX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TShomare3;
-        internal FensaroTextbox.TextboxX_fensaroAll TShomare2;
+        internal fensaro.TextboxX_fensaroAll TShomare3;
+        internal fensaro.TextboxX_fensaroAll TShomare2;
     }
 }

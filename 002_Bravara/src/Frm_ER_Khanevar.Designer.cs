@@ -49,7 +49,7 @@ namespace Bravara
 			
 			this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
 			this.buttonX1 = new DevComponents.DotNetBar.ButtonX();
-            this.TDeh = new ChekadTextbox.TextboxX_chekadAll();
+            this.TDeh = new fensaro.TextboxX_chekadAll();
             this.LDeh = new DevComponents.DotNetBar.LabelX();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(components);
@@ -71,20 +71,20 @@ namespace Bravara
             this.HelpToolStripButton = new System.Windows.Forms.ToolStripButton();
             this.GroupPanel2 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-            this.TAddress = new ChekadTextbox.TextboxX_chekadAll();
+            this.TAddress = new fensaro.TextboxX_chekadAll();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.TCodePosti = new ChekadTextbox.TextboxX_chekadAll();
+            this.TCodePosti = new fensaro.TextboxX_chekadAll();
             this.ChSaken = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TPelak = new ChekadTextbox.TextboxX_chekadAll();
+            this.TPelak = new fensaro.TextboxX_chekadAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TKhiaban = new ChekadTextbox.TextboxX_chekadAll();
-            this.TPhone = new ChekadTextbox.TextboxX_chekadAll();
+            this.TKhiaban = new fensaro.TextboxX_chekadAll();
+            this.TPhone = new fensaro.TextboxX_chekadAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new ChekadTextbox.TextboxX_chekadAll();
-            this.TKuche = new ChekadTextbox.TextboxX_chekadAll();
+            this.TId = new fensaro.TextboxX_chekadAll();
+            this.TKuche = new fensaro.TextboxX_chekadAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
 			this.OfficeFormAdorner1 = new Janus.Windows.Ribbon.OfficeFormAdorner(components);
 			this.OpenFileDialog1 = new System.Windows.Forms.OpenFileDialog();
@@ -147,12 +147,12 @@ namespace Bravara
             this.TDeh.Location = new System.Drawing.Point(557, 3);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 256;
-            this.TDeh.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.TDeh.TypeAll = fensaro.TypeAll.Nothing;
             this.TDeh.WatermarkText = "انتخاب با F1";
             this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
             // 
@@ -438,10 +438,10 @@ namespace Bravara
             this.TAddress.Location = new System.Drawing.Point(161, 70);
             this.TAddress.MaxLength = 400;
             this.TAddress.Name = "TAddress";
-            this.TAddress.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TAddress.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TAddress.Size = new System.Drawing.Size(756, 20);
             this.TAddress.TabIndex = 8;
-            this.TAddress.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.TAddress.TypeAll = fensaro.TypeAll.Nothing;
             this.TAddress.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TAddress.TextChanged += new System.EventHandler(this.TAddress_TextChanged);
             // 
@@ -465,11 +465,11 @@ namespace Bravara
             this.TCodePosti.Location = new System.Drawing.Point(161, 44);
             this.TCodePosti.MaxLength = 10;
             this.TCodePosti.Name = "TCodePosti";
-            this.TCodePosti.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TCodePosti.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TCodePosti.ShortcutsEnabled = false;
             this.TCodePosti.Size = new System.Drawing.Size(201, 20);
             this.TCodePosti.TabIndex = 7;
-            this.TCodePosti.TypeAll = ChekadTextbox.TypeAll.Adadi_FaqatMosbat;
+            this.TCodePosti.TypeAll = fensaro.TypeAll.Adadi_FaqatMosbat;
             this.TCodePosti.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TCodePosti.Leave += new System.EventHandler(this.TCodePosti_Leave);
             this.TCodePosti.TextChanged += new System.EventHandler(this.TCodePosti_TextChanged);
@@ -496,10 +496,10 @@ namespace Bravara
             this.TPelak.Location = new System.Drawing.Point(483, 44);
             this.TPelak.MaxLength = 100;
             this.TPelak.Name = "TPelak";
-            this.TPelak.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TPelak.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TPelak.Size = new System.Drawing.Size(114, 20);
             this.TPelak.TabIndex = 6;
-            this.TPelak.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.TPelak.TypeAll = fensaro.TypeAll.Nothing;
             this.TPelak.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TPelak.Leave += new System.EventHandler(this.TPelak_Leave);
             this.TPelak.TextChanged += new System.EventHandler(this.TPelak_TextChanged);
@@ -546,10 +546,10 @@ namespace Bravara
             this.TKhiaban.Location = new System.Drawing.Point(161, 18);
             this.TKhiaban.MaxLength = 150;
             this.TKhiaban.Name = "TKhiaban";
-            this.TKhiaban.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TKhiaban.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TKhiaban.Size = new System.Drawing.Size(201, 20);
             this.TKhiaban.TabIndex = 4;
-            this.TKhiaban.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.TKhiaban.TypeAll = fensaro.TypeAll.Nothing;
             this.TKhiaban.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TKhiaban.Leave += new System.EventHandler(this.TKhiaban_Leave);
             this.TKhiaban.TextChanged += new System.EventHandler(this.TKhiaban_TextChanged);
@@ -563,11 +563,11 @@ namespace Bravara
             this.TPhone.Location = new System.Drawing.Point(483, 18);
             this.TPhone.MaxLength = 8;
             this.TPhone.Name = "TPhone";
-            this.TPhone.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TPhone.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TPhone.ShortcutsEnabled = false;
             this.TPhone.Size = new System.Drawing.Size(114, 20);
             this.TPhone.TabIndex = 3;
-            this.TPhone.TypeAll = ChekadTextbox.TypeAll.Address;
+            this.TPhone.TypeAll = fensaro.TypeAll.Address;
             this.TPhone.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TPhone.TextChanged += new System.EventHandler(this.TPhone_TextChanged);
             // 
@@ -602,11 +602,11 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(811, 18);
             this.TId.MaxLength = 15;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(106, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = ChekadTextbox.TypeAll.Adadi_FaqatMosbat;
+            this.TId.TypeAll = fensaro.TypeAll.Adadi_FaqatMosbat;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -619,10 +619,10 @@ namespace Bravara
             this.TKuche.Location = new System.Drawing.Point(706, 44);
             this.TKuche.MaxLength = 150;
             this.TKuche.Name = "TKuche";
-            this.TKuche.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
+            this.TKuche.NoeEjbariAll = fensaro.NoeEjbariAll.SadayeAdadi_FaqatMosbat_BaMamiz;
             this.TKuche.Size = new System.Drawing.Size(211, 20);
             this.TKuche.TabIndex = 5;
-            this.TKuche.TypeAll = ChekadTextbox.TypeAll.Nothing;
+            this.TKuche.TypeAll = fensaro.TypeAll.Nothing;
             this.TKuche.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TKuche.Leave += new System.EventHandler(this.TKuche_Leave);
             this.TKuche.TextChanged += new System.EventHandler(this.TKuche_TextChanged);
@@ -698,29 +698,29 @@ namespace Bravara
         internal DevComponents.DotNetBar.Controls.GroupPanel GroupPanel2;
 
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal ChekadTextbox.TextboxX_chekadAll TPhone;
+        internal fensaro.TextboxX_chekadAll TPhone;
         internal DevComponents.DotNetBar.LabelX LabelX2;
-        internal ChekadTextbox.TextboxX_chekadAll TId;
+        internal fensaro.TextboxX_chekadAll TId;
         internal Janus.Windows.GridEX.GridEX Dg;
         internal DevComponents.DotNetBar.LabelX labelX3;
 
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChSaken;
 
-        internal ChekadTextbox.TextboxX_chekadAll TCodePosti;
+        internal fensaro.TextboxX_chekadAll TCodePosti;
         internal DevComponents.DotNetBar.LabelX labelX6;
-        internal ChekadTextbox.TextboxX_chekadAll TPelak;
+        internal fensaro.TextboxX_chekadAll TPelak;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal ChekadTextbox.TextboxX_chekadAll TKuche;
+        internal fensaro.TextboxX_chekadAll TKuche;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal ChekadTextbox.TextboxX_chekadAll TKhiaban;
-		internal ChekadTextbox.TextboxX_chekadAll TAddress;
+        internal fensaro.TextboxX_chekadAll TKhiaban;
+		internal fensaro.TextboxX_chekadAll TAddress;
         internal DevComponents.DotNetBar.LabelX labelX7;
         internal DevComponents.DotNetBar.ButtonX ButtonX5;
 		internal System.Windows.Forms.ToolStripButton EditButton;
 		internal System.Windows.Forms.ToolStripButton PrintToolStripButton;
 		internal Janus.Windows.Ribbon.OfficeFormAdorner OfficeFormAdorner1;
         private ToolStripButton ExportExcelButton;
-        internal ChekadTextbox.TextboxX_chekadAll TDeh;
+        internal fensaro.TextboxX_chekadAll TDeh;
         internal DevComponents.DotNetBar.LabelX LDeh;
         internal DevComponents.DotNetBar.ButtonX buttonX1;
         private ToolStripButton toolStripButton1;

@@ -12,23 +12,23 @@ namespace Bravara
         internal DevComponents.DotNetBar.PanelEx PanelEx1;
         private DevComponents.DotNetBar.TabControl tabControl1;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel2;
-        internal FensaroTextbox.TextboxX_fensaroAll textboxX_fensaro15;
-        internal FensaroTextbox.TextboxX_fensaroAll textboxX_fensaro14;
+        internal fensaro.TextboxX_fensaroAll textboxX_fensaro15;
+        internal fensaro.TextboxX_fensaroAll textboxX_fensaro14;
         internal DevComponents.DotNetBar.LabelX labelX32;
         private DevComponents.DotNetBar.TabItem tabItem2;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
-        internal FensaroTextbox.TextboxX_fensaroAll TSerialShenasname;
-        internal FensaroTextbox.TextboxX_fensaroAll TShomareShenasname;
-        internal FensaroTextbox.TextboxX_fensaroAll Datefot;
-        internal FensaroTextbox.TextboxX_fensaroAll tShoghl;
+        internal fensaro.TextboxX_fensaroAll TSerialShenasname;
+        internal fensaro.TextboxX_fensaroAll TShomareShenasname;
+        internal fensaro.TextboxX_fensaroAll Datefot;
+        internal fensaro.TextboxX_fensaroAll tShoghl;
         internal DevComponents.DotNetBar.Controls.ComboBoxEx CoVaziattahhol;
         internal DevComponents.Editors.ComboItem comboItem1;
         internal DevComponents.Editors.ComboItem comboItem4;
-        internal FensaroTextbox.TextboxX_fensaroAll TReshteyeTahsili;
-        internal FensaroTextbox.TextboxX_fensaroAll TMizanetahsilat;
-        internal FensaroTextbox.TextboxX_fensaroAll TMobile;
-        internal FensaroTextbox.TextboxX_fensaroAll TDateTavallod;
-        internal FensaroTextbox.TextboxX_fensaroAll TNameMadar;
+        internal fensaro.TextboxX_fensaroAll TReshteyeTahsili;
+        internal fensaro.TextboxX_fensaroAll TMizanetahsilat;
+        internal fensaro.TextboxX_fensaroAll TMobile;
+        internal fensaro.TextboxX_fensaroAll TDateTavallod;
+        internal fensaro.TextboxX_fensaroAll TNameMadar;
         internal DevComponents.DotNetBar.Controls.ComboBoxEx CoJensiat;
         internal DevComponents.Editors.ComboItem ComboItem2;
         internal DevComponents.Editors.ComboItem ComboItem3;
@@ -44,18 +44,18 @@ namespace Bravara
         internal DevComponents.DotNetBar.LabelX labelX9;
         internal DevComponents.DotNetBar.LabelX labelX8;
         internal DevComponents.DotNetBar.LabelX labelX7;
-        internal FensaroTextbox.TextboxX_fensaroAll TCodemelli;
+        internal fensaro.TextboxX_fensaroAll TCodemelli;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChSarparast;
-        internal FensaroTextbox.TextboxX_fensaroAll TNamepedar;
+        internal fensaro.TextboxX_fensaroAll TNamepedar;
         internal DevComponents.DotNetBar.LabelX labelX6;
         internal DevComponents.DotNetBar.LabelX labelX3;
         internal DevComponents.DotNetBar.LabelX LabelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
-        internal FensaroTextbox.TextboxX_fensaroAll TNesbat;
+        internal fensaro.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TNesbat;
         internal DevComponents.DotNetBar.LabelX labelX4;
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
-        internal FensaroTextbox.TextboxX_fensaroAll TLastname;
+        internal fensaro.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TLastname;
         internal DevComponents.DotNetBar.LabelX labelX5;
         private DevComponents.DotNetBar.TabItem tabItem1;
 
@@ -73,8 +73,8 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         internal DevComponents.DotNetBar.LabelX labelX18;
-        internal FensaroTextbox.TextboxX_fensaroAll TnameKol;
-        internal FensaroTextbox.TextboxX_fensaroAll tt1;
+        internal fensaro.TextboxX_fensaroAll TnameKol;
+        internal fensaro.TextboxX_fensaroAll tt1;
 
 		/// <summary>
 		/// Clean up any resources being used.
@@ -117,21 +117,21 @@ namespace Bravara
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.tabControl1 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel1 = new DevComponents.DotNetBar.TabControlPanel();
-            this.tt1 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.tt1 = new fensaro.TextboxX_fensaroAll();
             this.labelX18 = new DevComponents.DotNetBar.LabelX();
-            this.TnameKol = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TSerialShenasname = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TShomareShenasname = new FensaroTextbox.TextboxX_fensaroAll();
-            this.Datefot = new FensaroTextbox.TextboxX_fensaroAll();
-            this.tShoghl = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TnameKol = new fensaro.TextboxX_fensaroAll();
+            this.TSerialShenasname = new fensaro.TextboxX_fensaroAll();
+            this.TShomareShenasname = new fensaro.TextboxX_fensaroAll();
+            this.Datefot = new fensaro.TextboxX_fensaroAll();
+            this.tShoghl = new fensaro.TextboxX_fensaroAll();
             this.CoVaziattahhol = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.comboItem1 = new DevComponents.Editors.ComboItem();
             this.comboItem4 = new DevComponents.Editors.ComboItem();
-            this.TReshteyeTahsili = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TMizanetahsilat = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TMobile = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TDateTavallod = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TNameMadar = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TReshteyeTahsili = new fensaro.TextboxX_fensaroAll();
+            this.TMizanetahsilat = new fensaro.TextboxX_fensaroAll();
+            this.TMobile = new fensaro.TextboxX_fensaroAll();
+            this.TDateTavallod = new fensaro.TextboxX_fensaroAll();
+            this.TNameMadar = new fensaro.TextboxX_fensaroAll();
             this.CoJensiat = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.ComboItem2 = new DevComponents.Editors.ComboItem();
             this.ComboItem3 = new DevComponents.Editors.ComboItem();
@@ -147,23 +147,23 @@ namespace Bravara
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.TCodemelli = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TCodemelli = new fensaro.TextboxX_fensaroAll();
             this.ChSarparast = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TNamepedar = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TNamepedar = new fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TNesbat = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
+            this.TNesbat = new fensaro.TextboxX_fensaroAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TLastname = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
+            this.TLastname = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabControlPanel2 = new DevComponents.DotNetBar.TabControlPanel();
-            this.textboxX_fensaro15 = new FensaroTextbox.TextboxX_fensaroAll();
-            this.textboxX_fensaro14 = new FensaroTextbox.TextboxX_fensaroAll();
+            this.textboxX_fensaro15 = new fensaro.TextboxX_fensaroAll();
+            this.textboxX_fensaro14 = new fensaro.TextboxX_fensaroAll();
             this.labelX32 = new DevComponents.DotNetBar.LabelX();
             this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
 
@@ -436,10 +436,10 @@ namespace Bravara
             this.tt1.Location = new System.Drawing.Point(739, 27);
             this.tt1.MaxLength = 200;
             this.tt1.Name = "tt1";
-            this.tt1.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.tt1.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.tt1.Size = new System.Drawing.Size(46, 20);
             this.tt1.TabIndex = 2;
-            this.tt1.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.tt1.TypeAll = fensaro.TypeAll.Int;
             this.tt1.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.tt1.WatermarkText = "کد";
             this.tt1.KeyDown += new System.Windows.Forms.KeyEventHandler(this.tt1_KeyDown);
@@ -463,10 +463,10 @@ namespace Bravara
             this.TnameKol.Location = new System.Drawing.Point(528, 105);
             this.TnameKol.MaxLength = 150;
             this.TnameKol.Name = "TnameKol";
-            this.TnameKol.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TnameKol.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TnameKol.Size = new System.Drawing.Size(212, 20);
             this.TnameKol.TabIndex = 95;
-            this.TnameKol.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TnameKol.TypeAll = fensaro.TypeAll.String;
             this.TnameKol.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TSerialShenasname
@@ -477,10 +477,10 @@ namespace Bravara
             this.TSerialShenasname.Location = new System.Drawing.Point(405, 53);
             this.TSerialShenasname.MaxLength = 15;
             this.TSerialShenasname.Name = "TSerialShenasname";
-            this.TSerialShenasname.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TSerialShenasname.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TSerialShenasname.Size = new System.Drawing.Size(117, 20);
             this.TSerialShenasname.TabIndex = 9;
-            this.TSerialShenasname.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TSerialShenasname.TypeAll = fensaro.TypeAll.String;
             this.TSerialShenasname.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TShomareShenasname
@@ -491,11 +491,11 @@ namespace Bravara
             this.TShomareShenasname.Location = new System.Drawing.Point(617, 53);
             this.TShomareShenasname.MaxLength = 10;
             this.TShomareShenasname.Name = "TShomareShenasname";
-            this.TShomareShenasname.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TShomareShenasname.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TShomareShenasname.ShortcutsEnabled = false;
             this.TShomareShenasname.Size = new System.Drawing.Size(123, 20);
             this.TShomareShenasname.TabIndex = 8;
-            this.TShomareShenasname.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TShomareShenasname.TypeAll = fensaro.TypeAll.Int;
             this.TShomareShenasname.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TShomareShenasname.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TShomareShenasname_KeyDown);
             // 
@@ -508,10 +508,10 @@ namespace Bravara
             this.Datefot.Location = new System.Drawing.Point(18, 105);
             this.Datefot.MaxLength = 10;
             this.Datefot.Name = "Datefot";
-            this.Datefot.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.Datefot.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.Datefot.Size = new System.Drawing.Size(137, 20);
             this.Datefot.TabIndex = 20;
-            this.Datefot.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.Datefot.TypeAll = fensaro.TypeAll.Date;
             this.Datefot.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.Datefot.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Datefot_KeyDown);
             // 
@@ -523,10 +523,10 @@ namespace Bravara
             this.tShoghl.Location = new System.Drawing.Point(226, 79);
             this.tShoghl.MaxLength = 200;
             this.tShoghl.Name = "tShoghl";
-            this.tShoghl.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.tShoghl.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.tShoghl.Size = new System.Drawing.Size(137, 20);
             this.tShoghl.TabIndex = 15;
-            this.tShoghl.TypeAll = FensaroTextbox.TypeAll.String;
+            this.tShoghl.TypeAll = fensaro.TypeAll.String;
             this.tShoghl.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.tShoghl.WatermarkText = "انتخاب با F1";
             this.tShoghl.KeyDown += new System.Windows.Forms.KeyEventHandler(this.tShoghl_KeyDown);
@@ -570,10 +570,10 @@ namespace Bravara
             this.TReshteyeTahsili.Location = new System.Drawing.Point(405, 79);
             this.TReshteyeTahsili.MaxLength = 150;
             this.TReshteyeTahsili.Name = "TReshteyeTahsili";
-            this.TReshteyeTahsili.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TReshteyeTahsili.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TReshteyeTahsili.Size = new System.Drawing.Size(117, 20);
             this.TReshteyeTahsili.TabIndex = 14;
-            this.TReshteyeTahsili.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TReshteyeTahsili.TypeAll = fensaro.TypeAll.String;
             this.TReshteyeTahsili.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TMizanetahsilat
@@ -584,10 +584,10 @@ namespace Bravara
             this.TMizanetahsilat.Location = new System.Drawing.Point(617, 79);
             this.TMizanetahsilat.MaxLength = 200;
             this.TMizanetahsilat.Name = "TMizanetahsilat";
-            this.TMizanetahsilat.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TMizanetahsilat.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TMizanetahsilat.Size = new System.Drawing.Size(123, 20);
             this.TMizanetahsilat.TabIndex = 13;
-            this.TMizanetahsilat.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TMizanetahsilat.TypeAll = fensaro.TypeAll.String;
             this.TMizanetahsilat.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TMizanetahsilat.WatermarkText = "انتخاب با F1";
             this.TMizanetahsilat.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TMizanetahsilat_KeyDown);
@@ -602,10 +602,10 @@ namespace Bravara
             this.TMobile.Location = new System.Drawing.Point(833, 105);
             this.TMobile.MaxLength = 10;
             this.TMobile.Name = "TMobile";
-            this.TMobile.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TMobile.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TMobile.Size = new System.Drawing.Size(108, 20);
             this.TMobile.TabIndex = 17;
-            this.TMobile.TypeAll = FensaroTextbox.TypeAll.Mobile;
+            this.TMobile.TypeAll = fensaro.TypeAll.Mobile;
             this.TMobile.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // TDateTavallod
@@ -616,10 +616,10 @@ namespace Bravara
             this.TDateTavallod.Location = new System.Drawing.Point(833, 79);
             this.TDateTavallod.MaxLength = 10;
             this.TDateTavallod.Name = "TDateTavallod";
-            this.TDateTavallod.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TDateTavallod.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TDateTavallod.Size = new System.Drawing.Size(108, 20);
             this.TDateTavallod.TabIndex = 12;
-            this.TDateTavallod.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDateTavallod.TypeAll = fensaro.TypeAll.Date;
             this.TDateTavallod.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TDateTavallod.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDateTavallod_KeyDown);
             // 
@@ -631,10 +631,10 @@ namespace Bravara
             this.TNameMadar.Location = new System.Drawing.Point(18, 53);
             this.TNameMadar.MaxLength = 150;
             this.TNameMadar.Name = "TNameMadar";
-            this.TNameMadar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TNameMadar.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TNameMadar.Size = new System.Drawing.Size(137, 20);
             this.TNameMadar.TabIndex = 11;
-            this.TNameMadar.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TNameMadar.TypeAll = fensaro.TypeAll.String;
             this.TNameMadar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // CoJensiat
@@ -797,11 +797,11 @@ namespace Bravara
             this.TCodemelli.Location = new System.Drawing.Point(833, 53);
             this.TCodemelli.MaxLength = 10;
             this.TCodemelli.Name = "TCodemelli";
-            this.TCodemelli.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TCodemelli.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TCodemelli.ShortcutsEnabled = false;
             this.TCodemelli.Size = new System.Drawing.Size(108, 20);
             this.TCodemelli.TabIndex = 7;
-            this.TCodemelli.TypeAll = FensaroTextbox.TypeAll.Mobile;
+            this.TCodemelli.TypeAll = fensaro.TypeAll.Mobile;
             this.TCodemelli.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TCodemelli.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TCodemelli_KeyDown);
             this.TCodemelli.TextChanged += new System.EventHandler(this.TCodemelli_TextChanged);
@@ -826,10 +826,10 @@ namespace Bravara
             this.TNamepedar.Location = new System.Drawing.Point(226, 53);
             this.TNamepedar.MaxLength = 150;
             this.TNamepedar.Name = "TNamepedar";
-            this.TNamepedar.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TNamepedar.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TNamepedar.Size = new System.Drawing.Size(137, 20);
             this.TNamepedar.TabIndex = 10;
-            this.TNamepedar.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TNamepedar.TypeAll = fensaro.TypeAll.String;
             this.TNamepedar.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX6
@@ -870,10 +870,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(226, 27);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TName.Size = new System.Drawing.Size(137, 20);
             this.TName.TabIndex = 5;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TName.TypeAll = fensaro.TypeAll.String;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TName.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TName_KeyDown);
             this.TName.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TName_KeyUp);
@@ -886,10 +886,10 @@ namespace Bravara
             this.TNesbat.Location = new System.Drawing.Point(617, 27);
             this.TNesbat.MaxLength = 200;
             this.TNesbat.Name = "TNesbat";
-            this.TNesbat.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TNesbat.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TNesbat.Size = new System.Drawing.Size(123, 20);
             this.TNesbat.TabIndex = 3;
-            this.TNesbat.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TNesbat.TypeAll = fensaro.TypeAll.String;
             this.TNesbat.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TNesbat.WatermarkText = "انتخاب با F1";
             this.TNesbat.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNesbat_KeyDown);
@@ -925,11 +925,11 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(833, 27);
             this.TId.MaxLength = 15;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(108, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Int;
+            this.TId.TypeAll = fensaro.TypeAll.Int;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -941,10 +941,10 @@ namespace Bravara
             this.TLastname.Location = new System.Drawing.Point(18, 27);
             this.TLastname.MaxLength = 150;
             this.TLastname.Name = "TLastname";
-            this.TLastname.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Persian;
+            this.TLastname.NoeEjbariAll = fensaro.NoeEjbariAll.Persian;
             this.TLastname.Size = new System.Drawing.Size(137, 20);
             this.TLastname.TabIndex = 6;
-            this.TLastname.TypeAll = FensaroTextbox.TypeAll.String;
+            this.TLastname.TypeAll = fensaro.TypeAll.String;
             this.TLastname.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.TLastname.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TLastname_KeyDown);
             this.TLastname.KeyUp += new System.Windows.Forms.KeyEventHandler(this.TLastname_KeyUp);
@@ -994,10 +994,10 @@ namespace Bravara
             this.textboxX_fensaro15.Location = new System.Drawing.Point(787, 27);
             this.textboxX_fensaro15.MaxLength = 150;
             this.textboxX_fensaro15.Name = "textboxX_fensaro15";
-            this.textboxX_fensaro15.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.textboxX_fensaro15.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.textboxX_fensaro15.Size = new System.Drawing.Size(114, 20);
             this.textboxX_fensaro15.TabIndex = 17;
-            this.textboxX_fensaro15.TypeAll = FensaroTextbox.TypeAll.String;
+            this.textboxX_fensaro15.TypeAll = fensaro.TypeAll.String;
             this.textboxX_fensaro15.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             this.textboxX_fensaro15.WatermarkText = "انتخاب با F1";
             // 
@@ -1011,10 +1011,10 @@ namespace Bravara
             this.textboxX_fensaro14.Location = new System.Drawing.Point(493, 27);
             this.textboxX_fensaro14.MaxLength = 150;
             this.textboxX_fensaro14.Name = "textboxX_fensaro14";
-            this.textboxX_fensaro14.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.EngPas;
+            this.textboxX_fensaro14.NoeEjbariAll = fensaro.NoeEjbariAll.EngPas;
             this.textboxX_fensaro14.Size = new System.Drawing.Size(296, 20);
             this.textboxX_fensaro14.TabIndex = 15;
-            this.textboxX_fensaro14.TypeAll = FensaroTextbox.TypeAll.String;
+            this.textboxX_fensaro14.TypeAll = fensaro.TypeAll.String;
             this.textboxX_fensaro14.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonFocused;
             // 
             // labelX32

@@ -30,28 +30,28 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
         private DevComponents.DotNetBar.TabControl tabControl1;
         private DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
         private System.Windows.Forms.GroupBox groupBox3;
-        internal FensaroTextbox.TextboxX_fensaroAll TDate;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TDate;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal DevComponents.DotNetBar.LabelX labelX5;
         internal DevComponents.DotNetBar.LabelX labelX10;
-        internal FensaroTextbox.TextboxX_fensaroAll TShomareParvane;
+        internal fensaro.TextboxX_fensaroAll TShomareParvane;
         internal DevComponents.DotNetBar.LabelX labelX11;
         internal DevComponents.DotNetBar.LabelX labelX12;
-        internal FensaroTextbox.TextboxX_fensaroAll TNoeSenf;
+        internal fensaro.TextboxX_fensaroAll TNoeSenf;
         private System.Windows.Forms.GroupBox groupBox4;
-        internal FensaroTextbox.TextboxX_fensaroAll TCodeMelli;
+        internal fensaro.TextboxX_fensaroAll TCodeMelli;
         internal DevComponents.DotNetBar.LabelX labelX13;
         internal DevComponents.DotNetBar.LabelX labelX14;
         internal DevComponents.DotNetBar.LabelX labelX15;
-        internal FensaroTextbox.TextboxX_fensaroAll TLastName;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TLastName;
+        internal fensaro.TextboxX_fensaroAll TName;
         internal DevComponents.DotNetBar.LabelX labelX16;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChGheyrefaal;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TId;
         private DevComponents.DotNetBar.TabItem tabItem1;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
         internal System.Windows.Forms.ToolStripButton toolStripButton1;
-        internal FensaroTextbox.TextboxX_fensaroAll TDeh;
+        internal fensaro.TextboxX_fensaroAll TDeh;
         internal DevComponents.DotNetBar.LabelX LDeh;
         internal DevComponents.DotNetBar.ButtonX ButtonX5;
         private string idafradForZamayem;
@@ -71,30 +71,30 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-            this.TDeh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDeh = new fensaro.TextboxX_fensaroAll();
             this.LDeh = new DevComponents.DotNetBar.LabelX();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.tabControl1 = new DevComponents.DotNetBar.TabControl();
             this.tabControlPanel1 = new DevComponents.DotNetBar.TabControlPanel();
             this.groupBox3 = new System.Windows.Forms.GroupBox();
-            this.TDate = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TDate = new fensaro.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
             this.labelX10 = new DevComponents.DotNetBar.LabelX();
-            this.TShomareParvane = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TShomareParvane = new fensaro.TextboxX_fensaroAll();
             this.labelX11 = new DevComponents.DotNetBar.LabelX();
             this.labelX12 = new DevComponents.DotNetBar.LabelX();
-            this.TNoeSenf = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TNoeSenf = new fensaro.TextboxX_fensaroAll();
             this.groupBox4 = new System.Windows.Forms.GroupBox();
-            this.TCodeMelli = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TCodeMelli = new fensaro.TextboxX_fensaroAll();
             this.labelX13 = new DevComponents.DotNetBar.LabelX();
             this.labelX14 = new DevComponents.DotNetBar.LabelX();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
-            this.TLastName = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TLastName = new fensaro.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
             this.labelX16 = new DevComponents.DotNetBar.LabelX();
             this.ChGheyrefaal = new DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
             this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
@@ -169,12 +169,12 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TDeh.Location = new System.Drawing.Point(550, 2);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Read;
+            this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.Read;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 256;
-            this.TDeh.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TDeh.TypeAll = fensaro.TypeAll.General;
             this.TDeh.WatermarkText = "انتخاب با F1";
             this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
             // 
@@ -284,10 +284,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TDate.Location = new System.Drawing.Point(290, 13);
             this.TDate.MaxLength = 10;
             this.TDate.Name = "TDate";
-            this.TDate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Read;
+            this.TDate.NoeEjbariAll = fensaro.NoeEjbariAll.Read;
             this.TDate.Size = new System.Drawing.Size(167, 20);
             this.TDate.TabIndex = 4;
-            this.TDate.TypeAll = FensaroTextbox.TypeAll.Date;
+            this.TDate.TypeAll = fensaro.TypeAll.Date;
             this.TDate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharh
@@ -302,10 +302,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TSharh.Location = new System.Drawing.Point(31, 39);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Read;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Read;
             this.TSharh.Size = new System.Drawing.Size(654, 20);
             this.TSharh.TabIndex = 6;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TSharh.TypeAll = fensaro.TypeAll.General;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
             // 
@@ -343,10 +343,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TShomareParvane.Location = new System.Drawing.Point(31, 13);
             this.TShomareParvane.MaxLength = 100;
             this.TShomareParvane.Name = "TShomareParvane";
-            this.TShomareParvane.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Read;
+            this.TShomareParvane.NoeEjbariAll = fensaro.NoeEjbariAll.Read;
             this.TShomareParvane.Size = new System.Drawing.Size(167, 20);
             this.TShomareParvane.TabIndex = 5;
-            this.TShomareParvane.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TShomareParvane.TypeAll = fensaro.TypeAll.General;
             this.TShomareParvane.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX11
@@ -383,10 +383,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TNoeSenf.Location = new System.Drawing.Point(518, 13);
             this.TNoeSenf.MaxLength = 200;
             this.TNoeSenf.Name = "TNoeSenf";
-            this.TNoeSenf.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Write;
+            this.TNoeSenf.NoeEjbariAll = fensaro.NoeEjbariAll.Write;
             this.TNoeSenf.Size = new System.Drawing.Size(167, 20);
             this.TNoeSenf.TabIndex = 3;
-            this.TNoeSenf.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TNoeSenf.TypeAll = fensaro.TypeAll.General;
             this.TNoeSenf.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNoeSenf.WatermarkText = "انتخاب با F1";
             this.TNoeSenf.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TNoeSenf_KeyDown);
@@ -423,10 +423,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TCodeMelli.Location = new System.Drawing.Point(31, 10);
             this.TCodeMelli.MaxLength = 10;
             this.TCodeMelli.Name = "TCodeMelli";
-            this.TCodeMelli.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Write;
+            this.TCodeMelli.NoeEjbariAll = fensaro.NoeEjbariAll.Write;
             this.TCodeMelli.Size = new System.Drawing.Size(167, 20);
             this.TCodeMelli.TabIndex = 72;
-            this.TCodeMelli.TypeAll = FensaroTextbox.TypeAll.NationalCode;
+            this.TCodeMelli.TypeAll = fensaro.TypeAll.NationalCode;
             this.TCodeMelli.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX13
@@ -474,10 +474,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TLastName.Location = new System.Drawing.Point(518, 10);
             this.TLastName.MaxLength = 150;
             this.TLastName.Name = "TLastName";
-            this.TLastName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Write;
+            this.TLastName.NoeEjbariAll = fensaro.NoeEjbariAll.Write;
             this.TLastName.Size = new System.Drawing.Size(167, 20);
             this.TLastName.TabIndex = 2;
-            this.TLastName.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TLastName.TypeAll = fensaro.TypeAll.General;
             this.TLastName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TLastName.WatermarkText = "انتخاب با F1";
             this.TLastName.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TLastName_KeyDown);
@@ -497,10 +497,10 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TName.Location = new System.Drawing.Point(290, 10);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Write;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Write;
             this.TName.Size = new System.Drawing.Size(167, 20);
             this.TName.TabIndex = 70;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.General;
+            this.TName.TypeAll = fensaro.TypeAll.General;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX16
@@ -538,11 +538,11 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             this.TId.Location = new System.Drawing.Point(830, 14);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Read;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Read;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(137, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.NationalCode;
+            this.TId.TypeAll = fensaro.TypeAll.NationalCode;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 

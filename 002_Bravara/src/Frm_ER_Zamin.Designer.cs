@@ -22,53 +22,53 @@ namespace Bravara
         private global::DevComponents.DotNetBar.TabItem tabItem2;
         private global::DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
         private global::DevComponents.DotNetBar.TabItem tabItem1;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TMasahat;
+        internal global::fensaro.TextboxX_fensaroAll TMasahat;
         internal global::DevComponents.DotNetBar.LabelX labelX4;
         internal global::DevComponents.DotNetBar.ButtonX BSanad;
         internal global::DevComponents.DotNetBar.ButtonX BChah;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TSharh;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TNoeZamin;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TKarbari;
+        internal global::fensaro.TextboxX_fensaroAll TSharh;
+        internal global::fensaro.TextboxX_fensaroAll TNoeZamin;
+        internal global::fensaro.TextboxX_fensaroAll TKarbari;
         internal global::DevComponents.DotNetBar.LabelX labelX16;
         internal global::DevComponents.DotNetBar.LabelX labelX15;
         internal global::DevComponents.DotNetBar.LabelX labelX14;
         internal global::DevComponents.DotNetBar.Controls.CheckBoxX ChSanad;
         internal global::DevComponents.DotNetBar.LabelX labelX7;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TCodeMelli;
+        internal global::fensaro.TextboxX_fensaroAll TCodeMelli;
         internal global::DevComponents.DotNetBar.Controls.CheckBoxX Chchah;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TAddress;
+        internal global::fensaro.TextboxX_fensaroAll TAddress;
         internal global::DevComponents.DotNetBar.LabelX labelX6;
         internal global::DevComponents.DotNetBar.LabelX labelX3;
         internal global::DevComponents.DotNetBar.LabelX LabelX2;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TLastName;
+        internal global::fensaro.TextboxX_fensaroAll TLastName;
         internal global::DevComponents.DotNetBar.LabelX LabelX1;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TId;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TName;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TIdboluk;
+        internal global::fensaro.TextboxX_fensaroAll TId;
+        internal global::fensaro.TextboxX_fensaroAll TName;
+        internal global::fensaro.TextboxX_fensaroAll TIdboluk;
         internal global::DevComponents.DotNetBar.LabelX labelX27;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TIdZirBoluk;
+        internal global::fensaro.TextboxX_fensaroAll TIdZirBoluk;
         internal global::DevComponents.DotNetBar.LabelX labelX28;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TNameZirBoluk;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TNameBoluk;
+        internal global::fensaro.TextboxX_fensaroAll TNameZirBoluk;
+        internal global::fensaro.TextboxX_fensaroAll TNameBoluk;
         private global::System.Windows.Forms.ToolStripButton ExportExcel;
         internal global::System.Windows.Forms.ToolStripButton toolStripButton1;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TDeh;
+        internal global::fensaro.TextboxX_fensaroAll TDeh;
         internal global::DevComponents.DotNetBar.LabelX LDeh;
         internal global::DevComponents.DotNetBar.ButtonX ButtonX5;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TGharb;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TJonub;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TShomal;
-        internal global::FensaroTextbox.TextboxX_fensaroAll TSharg;
+        internal global::fensaro.TextboxX_fensaroAll TGharb;
+        internal global::fensaro.TextboxX_fensaroAll TJonub;
+        internal global::fensaro.TextboxX_fensaroAll TShomal;
+        internal global::fensaro.TextboxX_fensaroAll TSharg;
         internal global::DevComponents.DotNetBar.LabelX labelX12;
         internal global::DevComponents.DotNetBar.LabelX labelX10;
         internal global::DevComponents.DotNetBar.LabelX labelX9;
         internal global::DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll Bakh;
-        internal FensaroTextbox.TextboxX_fensaroAll ShPelak;
+        internal fensaro.TextboxX_fensaroAll Bakh;
+        internal fensaro.TextboxX_fensaroAll ShPelak;
         internal DevComponents.DotNetBar.LabelX labelX22;
         internal DevComponents.DotNetBar.LabelX labelX23;
-        internal FensaroTextbox.TextboxX_fensaroAll Hoze;
-        internal FensaroTextbox.TextboxX_fensaroAll Gatae;
+        internal fensaro.TextboxX_fensaroAll Hoze;
+        internal fensaro.TextboxX_fensaroAll Gatae;
         internal DevComponents.DotNetBar.LabelX labelX24;
         internal DevComponents.DotNetBar.LabelX labelX25;
 
@@ -89,56 +89,56 @@ namespace Bravara
             global::Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new global::Janus.Windows.GridEX.GridEXLayout();
             this.PanelEx1 = new global::DevComponents.DotNetBar.PanelEx();
             this.ButtonX5 = new global::DevComponents.DotNetBar.ButtonX();
-            this.TDeh = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TDeh = new global::fensaro.TextboxX_fensaroAll();
             this.LDeh = new global::DevComponents.DotNetBar.LabelX();
             this.Dg = new global::Janus.Windows.GridEX.GridEX();
             this.tabControl1 = new global::DevComponents.DotNetBar.TabControl();
             this.tabControlPanel1 = new global::DevComponents.DotNetBar.TabControlPanel();
-            this.Hoze = new FensaroTextbox.TextboxX_fensaroAll();
-            this.Gatae = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Hoze = new fensaro.TextboxX_fensaroAll();
+            this.Gatae = new fensaro.TextboxX_fensaroAll();
             this.labelX24 = new DevComponents.DotNetBar.LabelX();
             this.labelX25 = new DevComponents.DotNetBar.LabelX();
-            this.Bakh = new FensaroTextbox.TextboxX_fensaroAll();
-            this.ShPelak = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Bakh = new fensaro.TextboxX_fensaroAll();
+            this.ShPelak = new fensaro.TextboxX_fensaroAll();
             this.labelX22 = new DevComponents.DotNetBar.LabelX();
             this.labelX23 = new DevComponents.DotNetBar.LabelX();
-            this.TMasahat = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TMasahat = new global::fensaro.TextboxX_fensaroAll();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
             this.BSanad = new global::DevComponents.DotNetBar.ButtonX();
             this.BChah = new global::DevComponents.DotNetBar.ButtonX();
-            this.TSharh = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TNoeZamin = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TKarbari = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharh = new global::fensaro.TextboxX_fensaroAll();
+            this.TNoeZamin = new global::fensaro.TextboxX_fensaroAll();
+            this.TKarbari = new global::fensaro.TextboxX_fensaroAll();
             this.labelX16 = new DevComponents.DotNetBar.LabelX();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
             this.labelX14 = new DevComponents.DotNetBar.LabelX();
             this.ChSanad = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.labelX7 = new DevComponents.DotNetBar.LabelX();
-            this.TCodeMelli = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TCodeMelli = new global::fensaro.TextboxX_fensaroAll();
             this.Chchah = new global::DevComponents.DotNetBar.Controls.CheckBoxX();
-            this.TAddress = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TAddress = new global::fensaro.TextboxX_fensaroAll();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TLastName = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TLastName = new global::fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TName = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new global::fensaro.TextboxX_fensaroAll();
+            this.TName = new global::fensaro.TextboxX_fensaroAll();
             this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
             this.tabControlPanel2 = new global::DevComponents.DotNetBar.TabControlPanel();
-            this.TGharb = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TJonub = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TShomal = new global::FensaroTextbox.TextboxX_fensaroAll();
-            this.TSharg = new global::FensaroTextbox.TextboxX_fensaroAll();
+            this.TGharb = new global::fensaro.TextboxX_fensaroAll();
+            this.TJonub = new global::fensaro.TextboxX_fensaroAll();
+            this.TShomal = new global::fensaro.TextboxX_fensaroAll();
+            this.TSharg = new global::fensaro.TextboxX_fensaroAll();
             this.labelX12 = new DevComponents.DotNetBar.LabelX();
             this.labelX10 = new DevComponents.DotNetBar.LabelX();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
-            this.TNameZirBoluk = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TNameBoluk = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TIdboluk = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TNameZirBoluk = new fensaro.TextboxX_fensaroAll();
+            this.TNameBoluk = new fensaro.TextboxX_fensaroAll();
+            this.TIdboluk = new fensaro.TextboxX_fensaroAll();
             this.labelX27 = new DevComponents.DotNetBar.LabelX();
-            this.TIdZirBoluk = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TIdZirBoluk = new fensaro.TextboxX_fensaroAll();
             this.labelX28 = new DevComponents.DotNetBar.LabelX();
             this.tabItem2 = new DevComponents.DotNetBar.TabItem(this.components);
             this.BindingNavigator1 = new global::System.Windows.Forms.BindingNavigator(this.components);
@@ -215,12 +215,12 @@ namespace Bravara
             this.TDeh.Location = new global::System.Drawing.Point(557, 2);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TDeh.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new global::System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 256;
-            this.TDeh.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TDeh.TypeAll = global::fensaro.TypeAll.String;
             this.TDeh.WatermarkText = "انتخاب با F1";
             this.TDeh.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
             // 
@@ -342,10 +342,10 @@ namespace Bravara
             this.Hoze.Location = new global::System.Drawing.Point(211, 90);
             this.Hoze.MaxLength = 50;
             this.Hoze.Name = "Hoze";
-            this.Hoze.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.Hoze.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.Hoze.Size = new global::System.Drawing.Size(204, 20);
             this.Hoze.TabIndex = 11;
-            this.Hoze.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.Hoze.TypeAll = global::fensaro.TypeAll.String;
             this.Hoze.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Gatae
@@ -357,10 +357,10 @@ namespace Bravara
             this.Gatae.Location = new global::System.Drawing.Point(761, 92);
             this.Gatae.MaxLength = 50;
             this.Gatae.Name = "Gatae";
-            this.Gatae.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.Gatae.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.Gatae.Size = new global::System.Drawing.Size(168, 20);
             this.Gatae.TabIndex = 10;
-            this.Gatae.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.Gatae.TypeAll = global::fensaro.TypeAll.String;
             this.Gatae.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX24
@@ -394,10 +394,10 @@ namespace Bravara
             this.Bakh.Location = new global::System.Drawing.Point(211, 64);
             this.Bakh.MaxLength = 50;
             this.Bakh.Name = "Bakh";
-            this.Bakh.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.Bakh.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.Bakh.Size = new global::System.Drawing.Size(204, 20);
             this.Bakh.TabIndex = 9;
-            this.Bakh.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.Bakh.TypeAll = global::fensaro.TypeAll.String;
             this.Bakh.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // ShPelak
@@ -409,10 +409,10 @@ namespace Bravara
             this.ShPelak.Location = new global::System.Drawing.Point(761, 66);
             this.ShPelak.MaxLength = 50;
             this.ShPelak.Name = "ShPelak";
-            this.ShPelak.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.ShPelak.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.ShPelak.Size = new global::System.Drawing.Size(168, 20);
             this.ShPelak.TabIndex = 8;
-            this.ShPelak.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.ShPelak.TypeAll = global::fensaro.TypeAll.String;
             this.ShPelak.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX22
@@ -446,11 +446,11 @@ namespace Bravara
             this.TMasahat.Location = new global::System.Drawing.Point(618, 39);
             this.TMasahat.MaxLength = 9;
             this.TMasahat.Name = "TMasahat";
-            this.TMasahat.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TMasahat.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TMasahat.ShortcutsEnabled = false;
             this.TMasahat.Size = new global::System.Drawing.Size(92, 20);
             this.TMasahat.TabIndex = 5;
-            this.TMasahat.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TMasahat.TypeAll = global::fensaro.TypeAll.String;
             this.TMasahat.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMasahat.WatermarkText = "مترمربع";
             this.TMasahat.KeyPress += new global::System.Windows.Forms.KeyPressEventHandler(this.TMasahat_KeyPress);
@@ -503,10 +503,10 @@ namespace Bravara
             this.TSharh.Location = new global::System.Drawing.Point(761, 38);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TSharh.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TSharh.Size = new global::System.Drawing.Size(203, 20);
             this.TSharh.TabIndex = 4;
-            this.TSharh.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TSharh.TypeAll = global::fensaro.TypeAll.String;
             this.TSharh.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNoeZamin
@@ -518,10 +518,10 @@ namespace Bravara
             this.TNoeZamin.Location = new global::System.Drawing.Point(21, 12);
             this.TNoeZamin.MaxLength = 200;
             this.TNoeZamin.Name = "TNoeZamin";
-            this.TNoeZamin.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.AllNotJustEjbari;
+            this.TNoeZamin.NoeEjbariAll = global::fensaro.NoeEjbariAll.AllNotJustEjbari;
             this.TNoeZamin.Size = new global::System.Drawing.Size(137, 20);
             this.TNoeZamin.TabIndex = 3;
-            this.TNoeZamin.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TNoeZamin.TypeAll = global::fensaro.TypeAll.String;
             this.TNoeZamin.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TNoeZamin.WatermarkText = "انتخاب با F1";
             this.TNoeZamin.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TNoeZamin_KeyDown);
@@ -537,10 +537,10 @@ namespace Bravara
             this.TKarbari.Location = new global::System.Drawing.Point(21, 38);
             this.TKarbari.MaxLength = 200;
             this.TKarbari.Name = "TKarbari";
-            this.TKarbari.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TKarbari.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TKarbari.Size = new global::System.Drawing.Size(137, 20);
             this.TKarbari.TabIndex = 7;
-            this.TKarbari.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TKarbari.TypeAll = global::fensaro.TypeAll.String;
             this.TKarbari.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TKarbari.WatermarkText = "انتخاب با F1";
             this.TKarbari.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TKarbari_KeyDown);
@@ -615,10 +615,10 @@ namespace Bravara
             this.TCodeMelli.Location = new global::System.Drawing.Point(211, 12);
             this.TCodeMelli.MaxLength = 10;
             this.TCodeMelli.Name = "TCodeMelli";
-            this.TCodeMelli.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.AllNotJustEjbari;
+            this.TCodeMelli.NoeEjbariAll = global::fensaro.NoeEjbariAll.AllNotJustEjbari;
             this.TCodeMelli.Size = new global::System.Drawing.Size(137, 20);
             this.TCodeMelli.TabIndex = 189;
-            this.TCodeMelli.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TCodeMelli.TypeAll = global::fensaro.TypeAll.String;
             this.TCodeMelli.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TCodeMelli.TextChanged += new global::System.EventHandler(this.TCodeMelli_TextChanged);
             // 
@@ -645,10 +645,10 @@ namespace Bravara
             this.TAddress.Location = new global::System.Drawing.Point(211, 38);
             this.TAddress.MaxLength = 200;
             this.TAddress.Name = "TAddress";
-            this.TAddress.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TAddress.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TAddress.Size = new global::System.Drawing.Size(347, 20);
             this.TAddress.TabIndex = 6;
-            this.TAddress.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TAddress.TypeAll = global::fensaro.TypeAll.String;
             this.TAddress.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX6
@@ -693,10 +693,10 @@ namespace Bravara
             this.TLastName.Location = new global::System.Drawing.Point(618, 12);
             this.TLastName.MaxLength = 150;
             this.TLastName.Name = "TLastName";
-            this.TLastName.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.AllNotJustEjbari;
+            this.TLastName.NoeEjbariAll = global::fensaro.NoeEjbariAll.AllNotJustEjbari;
             this.TLastName.Size = new global::System.Drawing.Size(137, 20);
             this.TLastName.TabIndex = 1;
-            this.TLastName.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TLastName.TypeAll = global::fensaro.TypeAll.String;
             this.TLastName.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TLastName.WatermarkText = "انتخاب با F1";
             this.TLastName.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TLastName_KeyDown);
@@ -723,11 +723,11 @@ namespace Bravara
             this.TId.Location = new global::System.Drawing.Point(856, 12);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TId.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new global::System.Drawing.Size(108, 20);
             this.TId.TabIndex = 0;
-            this.TId.TypeAll = global::FensaroTextbox.TypeAll.JustNumbers;
+            this.TId.TypeAll = global::fensaro.TypeAll.JustNumbers;
             this.TId.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new global::System.EventHandler(this.TId_TextChanged);
             // 
@@ -741,10 +741,10 @@ namespace Bravara
             this.TName.Location = new global::System.Drawing.Point(421, 11);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.AllNotJustEjbari;
+            this.TName.NoeEjbariAll = global::fensaro.NoeEjbariAll.AllNotJustEjbari;
             this.TName.Size = new global::System.Drawing.Size(137, 20);
             this.TName.TabIndex = 186;
-            this.TName.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TName.TypeAll = global::fensaro.TypeAll.String;
             this.TName.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // tabItem1
@@ -795,10 +795,10 @@ namespace Bravara
             this.TGharb.Location = new global::System.Drawing.Point(116, 91);
             this.TGharb.MaxLength = 200;
             this.TGharb.Name = "TGharb";
-            this.TGharb.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TGharb.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TGharb.Size = new global::System.Drawing.Size(347, 20);
             this.TGharb.TabIndex = 21;
-            this.TGharb.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TGharb.TypeAll = global::fensaro.TypeAll.String;
             this.TGharb.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TJonub
@@ -810,10 +810,10 @@ namespace Bravara
             this.TJonub.Location = new global::System.Drawing.Point(116, 65);
             this.TJonub.MaxLength = 200;
             this.TJonub.Name = "TJonub";
-            this.TJonub.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TJonub.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TJonub.Size = new global::System.Drawing.Size(347, 20);
             this.TJonub.TabIndex = 19;
-            this.TJonub.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TJonub.TypeAll = global::fensaro.TypeAll.String;
             this.TJonub.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TShomal
@@ -825,10 +825,10 @@ namespace Bravara
             this.TShomal.Location = new global::System.Drawing.Point(523, 65);
             this.TShomal.MaxLength = 200;
             this.TShomal.Name = "TShomal";
-            this.TShomal.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TShomal.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TShomal.Size = new global::System.Drawing.Size(346, 20);
             this.TShomal.TabIndex = 18;
-            this.TShomal.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TShomal.TypeAll = global::fensaro.TypeAll.String;
             this.TShomal.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TSharg
@@ -840,10 +840,10 @@ namespace Bravara
             this.TSharg.Location = new global::System.Drawing.Point(522, 91);
             this.TSharg.MaxLength = 200;
             this.TSharg.Name = "TSharg";
-            this.TSharg.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TSharg.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TSharg.Size = new global::System.Drawing.Size(347, 20);
             this.TSharg.TabIndex = 20;
-            this.TSharg.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TSharg.TypeAll = global::fensaro.TypeAll.String;
             this.TSharg.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // labelX12
@@ -900,10 +900,10 @@ namespace Bravara
             this.TNameZirBoluk.Location = new global::System.Drawing.Point(278, 10);
             this.TNameZirBoluk.MaxLength = 3;
             this.TNameZirBoluk.Name = "TNameZirBoluk";
-            this.TNameZirBoluk.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TNameZirBoluk.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TNameZirBoluk.Size = new global::System.Drawing.Size(350, 20);
             this.TNameZirBoluk.TabIndex = 19;
-            this.TNameZirBoluk.TypeAll = global::FensaroTextbox.TypeAll.JustNumbers;
+            this.TNameZirBoluk.TypeAll = global::fensaro.TypeAll.JustNumbers;
             this.TNameZirBoluk.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TNameBoluk
@@ -916,10 +916,10 @@ namespace Bravara
             this.TNameBoluk.Location = new global::System.Drawing.Point(278, 37);
             this.TNameBoluk.MaxLength = 3;
             this.TNameBoluk.Name = "TNameBoluk";
-            this.TNameBoluk.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TNameBoluk.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TNameBoluk.Size = new global::System.Drawing.Size(350, 20);
             this.TNameBoluk.TabIndex = 18;
-            this.TNameBoluk.TypeAll = global::FensaroTextbox.TypeAll.JustNumbers;
+            this.TNameBoluk.TypeAll = global::fensaro.TypeAll.JustNumbers;
             this.TNameBoluk.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // TIdboluk
@@ -932,10 +932,10 @@ namespace Bravara
             this.TIdboluk.Location = new global::System.Drawing.Point(626, 37);
             this.TIdboluk.MaxLength = 3;
             this.TIdboluk.Name = "TIdboluk";
-            this.TIdboluk.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TIdboluk.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TIdboluk.Size = new global::System.Drawing.Size(73, 20);
             this.TIdboluk.TabIndex = 17;
-            this.TIdboluk.TypeAll = global::FensaroTextbox.TypeAll.JustNumbers;
+            this.TIdboluk.TypeAll = global::fensaro.TypeAll.JustNumbers;
             this.TIdboluk.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdboluk.KeyUp += new global::System.Windows.Forms.KeyEventHandler(this.TIdboluk_KeyUp);
             // 
@@ -959,10 +959,10 @@ namespace Bravara
             this.TIdZirBoluk.Location = new global::System.Drawing.Point(626, 10);
             this.TIdZirBoluk.MaxLength = 3;
             this.TIdZirBoluk.Name = "TIdZirBoluk";
-            this.TIdZirBoluk.NoeEjbariAll = global::FensaroTextbox.NoeEjbariAll.JustHoroof;
+            this.TIdZirBoluk.NoeEjbariAll = global::fensaro.NoeEjbariAll.JustHoroof;
             this.TIdZirBoluk.Size = new global::System.Drawing.Size(73, 20);
             this.TIdZirBoluk.TabIndex = 15;
-            this.TIdZirBoluk.TypeAll = global::FensaroTextbox.TypeAll.String;
+            this.TIdZirBoluk.TypeAll = global::fensaro.TypeAll.String;
             this.TIdZirBoluk.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TIdZirBoluk.WatermarkText = "انتخاب با F1";
             this.TIdZirBoluk.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TIdZirBoluk_KeyDown);

@@ -18,26 +18,26 @@ internal System.Windows.Forms.ToolStripSeparator BindingNavigatorSeparator1;
 internal System.Windows.Forms.ToolStripButton HelpToolStripButton;
 internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
 internal DevComponents.DotNetBar.Controls.GroupPanel GroupPanel2;
-internal FensaroTextbox.TextboxX_fensaroAll TOmg;
-internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+internal fensaro.TextboxX_fensaroAll TOmg;
+internal fensaro.TextboxX_fensaroAll TSharh;
 internal DevComponents.DotNetBar.LabelX labelX16;
 internal DevComponents.DotNetBar.Controls.CheckBoxX ChParvane;
 internal DevComponents.DotNetBar.Controls.CheckBoxX ChGheyrefaal;
-internal FensaroTextbox.TextboxX_fensaroAll TMakan;
+internal fensaro.TextboxX_fensaroAll TMakan;
 internal DevComponents.DotNetBar.LabelX labelX3;
 internal DevComponents.DotNetBar.LabelX LabelX2;
 internal DevComponents.DotNetBar.LabelX LabelX1;
-internal FensaroTextbox.TextboxX_fensaroAll TDateHafr;
+internal fensaro.TextboxX_fensaroAll TDateHafr;
 internal DevComponents.DotNetBar.Controls.GroupPanel groupPanel1;
-internal FensaroTextbox.TextboxX_fensaroAll TOmgP;
+internal fensaro.TextboxX_fensaroAll TOmgP;
 internal DevComponents.DotNetBar.LabelX labelX4;
 internal DevComponents.DotNetBar.Controls.CheckBoxX ChPayankar;
-internal FensaroTextbox.TextboxX_fensaroAll TSharhP;
+internal fensaro.TextboxX_fensaroAll TSharhP;
 internal DevComponents.DotNetBar.LabelX labelX5;
 internal DevComponents.DotNetBar.LabelX labelX7;
-internal FensaroTextbox.TextboxX_fensaroAll TShParvane;
+internal fensaro.TextboxX_fensaroAll TShParvane;
 internal DevComponents.DotNetBar.LabelX labelX8;
-internal FensaroTextbox.TextboxX_fensaroAll TDateHafrP;
+internal fensaro.TextboxX_fensaroAll TDateHafrP;
 internal System.Windows.Forms.ToolStripButton toolStripButton1;
 
 /// <summary>
@@ -67,14 +67,14 @@ private void InitializeComponent()
     this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
     this.groupPanel1 = new DevComponents.DotNetBar.Controls.GroupPanel();
     this.labelX8 = new DevComponents.DotNetBar.LabelX();
-    this.TDateHafrP = new FensaroTextbox.TextboxX_fensaroAll();
-    this.TOmgP = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TDateHafrP = new fensaro.TextboxX_fensaroAll();
+    this.TOmgP = new fensaro.TextboxX_fensaroAll();
     this.labelX4 = new DevComponents.DotNetBar.LabelX();
     this.ChPayankar = new DevComponents.DotNetBar.Controls.CheckBoxX();
-    this.TSharhP = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TSharhP = new fensaro.TextboxX_fensaroAll();
     this.labelX5 = new DevComponents.DotNetBar.LabelX();
     this.labelX7 = new DevComponents.DotNetBar.LabelX();
-    this.TShParvane = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TShParvane = new fensaro.TextboxX_fensaroAll();
     this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
     this.BindingNavigatorSeparator = new System.Windows.Forms.ToolStripSeparator();
     this.SaveButton = new System.Windows.Forms.ToolStripButton();
@@ -85,16 +85,16 @@ private void InitializeComponent()
     this.HelpToolStripButton = new System.Windows.Forms.ToolStripButton();
     this.toolStripSeparator = new System.Windows.Forms.ToolStripSeparator();
     this.GroupPanel2 = new DevComponents.DotNetBar.Controls.GroupPanel();
-    this.TOmg = new FensaroTextbox.TextboxX_fensaroAll();
-    this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TOmg = new fensaro.TextboxX_fensaroAll();
+    this.TSharh = new fensaro.TextboxX_fensaroAll();
     this.labelX16 = new DevComponents.DotNetBar.LabelX();
     this.ChParvane = new DevComponents.DotNetBar.Controls.CheckBoxX();
     this.ChGheyrefaal = new DevComponents.DotNetBar.Controls.CheckBoxX();
-    this.TMakan = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TMakan = new fensaro.TextboxX_fensaroAll();
     this.labelX3 = new DevComponents.DotNetBar.LabelX();
     this.LabelX2 = new DevComponents.DotNetBar.LabelX();
     this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-    this.TDateHafr = new FensaroTextbox.TextboxX_fensaroAll();
+    this.TDateHafr = new fensaro.TextboxX_fensaroAll();
     ((System.ComponentModel.ISupportInitialize)(this.OfficeFormAdorner1)).BeginInit();
     this.PanelEx1.SuspendLayout();
     this.groupPanel1.SuspendLayout();
@@ -191,10 +191,10 @@ private void InitializeComponent()
     this.TDateHafrP.Location = new System.Drawing.Point(299, 13);
     this.TDateHafrP.MaxLength = 3;
     this.TDateHafrP.Name = "TDateHafrP";
-    this.TDateHafrP.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TDateHafrP.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TDateHafrP.Size = new System.Drawing.Size(135, 20);
     this.TDateHafrP.TabIndex = 8;
-    this.TDateHafrP.TypeAll = FensaroTextbox.TypeAll.Eqamat_ححص;
+    this.TDateHafrP.TypeAll = fensaro.TypeAll.Eqamat_ححص;
     this.TDateHafrP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // TOmgP
@@ -208,11 +208,11 @@ private void InitializeComponent()
     this.TOmgP.Location = new System.Drawing.Point(47, 13);
     this.TOmgP.MaxLength = 3;
     this.TOmgP.Name = "TOmgP";
-    this.TOmgP.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TOmgP.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TOmgP.ShortcutsEnabled = false;
     this.TOmgP.Size = new System.Drawing.Size(135, 20);
     this.TOmgP.TabIndex = 9;
-    this.TOmgP.TypeAll = FensaroTextbox.TypeAll.عدد;
+    this.TOmgP.TypeAll = fensaro.TypeAll.عدد;
     this.TOmgP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     this.TOmgP.WatermarkText = "متر";
     // 
@@ -248,10 +248,10 @@ private void InitializeComponent()
     this.TSharhP.Location = new System.Drawing.Point(47, 39);
     this.TSharhP.MaxLength = 200;
     this.TSharhP.Name = "TSharhP";
-    this.TSharhP.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TSharhP.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TSharhP.Size = new System.Drawing.Size(634, 20);
     this.TSharhP.TabIndex = 10;
-    this.TSharhP.TypeAll = FensaroTextbox.TypeAll.All;
+    this.TSharhP.TypeAll = fensaro.TypeAll.All;
     this.TSharhP.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // labelX5
@@ -285,10 +285,10 @@ private void InitializeComponent()
     this.TShParvane.Location = new System.Drawing.Point(546, 13);
     this.TShParvane.MaxLength = 100;
     this.TShParvane.Name = "TShParvane";
-    this.TShParvane.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TShParvane.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TShParvane.Size = new System.Drawing.Size(135, 20);
     this.TShParvane.TabIndex = 7;
-    this.TShParvane.TypeAll = FensaroTextbox.TypeAll.All;
+    this.TShParvane.TypeAll = fensaro.TypeAll.All;
     this.TShParvane.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // BindingNavigator1
@@ -435,11 +435,11 @@ private void InitializeComponent()
     this.TOmg.Location = new System.Drawing.Point(47, 13);
     this.TOmg.MaxLength = 3;
     this.TOmg.Name = "TOmg";
-    this.TOmg.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TOmg.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TOmg.ShortcutsEnabled = false;
     this.TOmg.Size = new System.Drawing.Size(135, 20);
     this.TOmg.TabIndex = 2;
-    this.TOmg.TypeAll = FensaroTextbox.TypeAll.عدد;
+    this.TOmg.TypeAll = fensaro.TypeAll.عدد;
     this.TOmg.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     this.TOmg.WatermarkText = "متر";
     // 
@@ -454,10 +454,10 @@ private void InitializeComponent()
     this.TSharh.Location = new System.Drawing.Point(47, 65);
     this.TSharh.MaxLength = 200;
     this.TSharh.Name = "TSharh";
-    this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TSharh.Size = new System.Drawing.Size(634, 20);
     this.TSharh.TabIndex = 4;
-    this.TSharh.TypeAll = FensaroTextbox.TypeAll.All;
+    this.TSharh.TypeAll = fensaro.TypeAll.All;
     this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // labelX16
@@ -503,10 +503,10 @@ private void InitializeComponent()
     this.TMakan.Location = new System.Drawing.Point(47, 39);
     this.TMakan.MaxLength = 200;
     this.TMakan.Name = "TMakan";
-    this.TMakan.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TMakan.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TMakan.Size = new System.Drawing.Size(634, 20);
     this.TMakan.TabIndex = 3;
-    this.TMakan.TypeAll = FensaroTextbox.TypeAll.All;
+    this.TMakan.TypeAll = fensaro.TypeAll.All;
     this.TMakan.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // labelX3
@@ -550,10 +550,10 @@ private void InitializeComponent()
     this.TDateHafr.Location = new System.Drawing.Point(546, 13);
     this.TDateHafr.MaxLength = 10;
     this.TDateHafr.Name = "TDateHafr";
-    this.TDateHafr.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.TextBoxX;
+    this.TDateHafr.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TDateHafr.Size = new System.Drawing.Size(135, 20);
     this.TDateHafr.TabIndex = 1;
-    this.TDateHafr.TypeAll = FensaroTextbox.TypeAll.Eqamat_ححص;
+    this.TDateHafr.TypeAll = fensaro.TypeAll.Eqamat_ححص;
     this.TDateHafr.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
     // 
     // Frm_ER_Zamin_Chah

@@ -21,7 +21,7 @@ namespace Bravara
             this.OfficeFormAdorner1 = new Janus.Windows.Ribbon.OfficeFormAdorner(this.components);
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
             this.labelX15 = new DevComponents.DotNetBar.LabelX();
-            this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TSharh = new fensaro.TextboxX_fensaroAll();
             this.CoNoemalekiat = new DevComponents.DotNetBar.Controls.ComboBoxEx();
             this.comboItem2 = new DevComponents.Editors.ComboItem();
             this.comboItem3 = new DevComponents.Editors.ComboItem();
@@ -37,19 +37,19 @@ namespace Bravara
             this.toolStripSeparator = new System.Windows.Forms.ToolStripSeparator();
             this.GroupPanel2 = new DevComponents.DotNetBar.Controls.GroupPanel();
             this.labelX4 = new DevComponents.DotNetBar.LabelX();
-            this.TMizanMalekiat = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TSharhMoshai = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TMizanMalekiat = new fensaro.TextboxX_fensaroAll();
+            this.TSharhMoshai = new fensaro.TextboxX_fensaroAll();
             this.labelX16 = new DevComponents.DotNetBar.LabelX();
             this.labelX9 = new DevComponents.DotNetBar.LabelX();
-            this.TCodeMellki = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TCodeMellki = new fensaro.TextboxX_fensaroAll();
             this.ChMalekAsli = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.labelX6 = new DevComponents.DotNetBar.LabelX();
             this.labelX3 = new DevComponents.DotNetBar.LabelX();
             this.LabelX2 = new DevComponents.DotNetBar.LabelX();
-            this.TLastName = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TLastName = new fensaro.TextboxX_fensaroAll();
             this.LabelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
-            this.TName = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
+            this.TName = new fensaro.TextboxX_fensaroAll();
             this.SaveButton = new System.Windows.Forms.ToolStripButton();
             this.EditButton = new System.Windows.Forms.ToolStripButton();
             this.DeleteButton = new System.Windows.Forms.ToolStripButton();
@@ -116,10 +116,10 @@ namespace Bravara
             this.TSharh.Location = new System.Drawing.Point(40, 28);
             this.TSharh.MaxLength = 200;
             this.TSharh.Name = "TSharh";
-            this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TSharh.Size = new System.Drawing.Size(415, 20);
             this.TSharh.TabIndex = 180;
-            this.TSharh.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharh.TypeAll = fensaro.TypeAll.Text;
             this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // CoNoemalekiat
@@ -329,11 +329,11 @@ namespace Bravara
             this.TMizanMalekiat.Location = new System.Drawing.Point(809, 38);
             this.TMizanMalekiat.MaxLength = 4;
             this.TMizanMalekiat.Name = "TMizanMalekiat";
-            this.TMizanMalekiat.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Required;
+            this.TMizanMalekiat.NoeEjbariAll = fensaro.NoeEjbariAll.Required;
             this.TMizanMalekiat.ShortcutsEnabled = false;
             this.TMizanMalekiat.Size = new System.Drawing.Size(108, 20);
             this.TMizanMalekiat.TabIndex = 3;
-            this.TMizanMalekiat.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TMizanMalekiat.TypeAll = fensaro.TypeAll.Text;
             this.TMizanMalekiat.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TMizanMalekiat.TextChanged += new System.EventHandler(this.TMizanMalekiat_TextChanged);
             this.TMizanMalekiat.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TMizanMalekiat_KeyDown);
@@ -348,10 +348,10 @@ namespace Bravara
             this.TSharhMoshai.Location = new System.Drawing.Point(5, 64);
             this.TSharhMoshai.MaxLength = 200;
             this.TSharhMoshai.Name = "TSharhMoshai";
-            this.TSharhMoshai.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TSharhMoshai.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TSharhMoshai.Size = new System.Drawing.Size(912, 20);
             this.TSharhMoshai.TabIndex = 4;
-            this.TSharhMoshai.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TSharhMoshai.TypeAll = fensaro.TypeAll.Text;
             this.TSharhMoshai.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TSharhMoshai.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharhMoshai_KeyDown);
             // 
@@ -384,11 +384,11 @@ namespace Bravara
             this.TCodeMellki.Location = new System.Drawing.Point(5, 12);
             this.TCodeMellki.MaxLength = 10;
             this.TCodeMellki.Name = "TCodeMellki";
-            this.TCodeMellki.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TCodeMellki.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TCodeMellki.ShortcutsEnabled = false;
             this.TCodeMellki.Size = new System.Drawing.Size(172, 20);
             this.TCodeMellki.TabIndex = 19;
-            this.TCodeMellki.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TCodeMellki.TypeAll = fensaro.TypeAll.number;
             this.TCodeMellki.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TCodeMellki.TextChanged += new System.EventHandler(this.TCodeMellki_TextChanged);
             // 
@@ -440,10 +440,10 @@ namespace Bravara
             this.TLastName.Location = new System.Drawing.Point(503, 12);
             this.TLastName.MaxLength = 150;
             this.TLastName.Name = "TLastName";
-            this.TLastName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TLastName.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TLastName.Size = new System.Drawing.Size(172, 20);
             this.TLastName.TabIndex = 2;
-            this.TLastName.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TLastName.TypeAll = fensaro.TypeAll.Text;
             this.TLastName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TLastName.WatermarkText = "انتخاب با F1";
             this.TLastName.TextChanged += new System.EventHandler(this.TLastName_TextChanged);
@@ -469,11 +469,11 @@ namespace Bravara
             this.TId.Location = new System.Drawing.Point(809, 12);
             this.TId.MaxLength = 3;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(108, 20);
             this.TId.TabIndex = 1;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Number;
+            this.TId.TypeAll = fensaro.TypeAll.number;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
             // 
@@ -486,10 +486,10 @@ namespace Bravara
             this.TName.Location = new System.Drawing.Point(267, 12);
             this.TName.MaxLength = 150;
             this.TName.Name = "TName";
-            this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.NotRequired;
+            this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.NotRequired;
             this.TName.Size = new System.Drawing.Size(172, 20);
             this.TName.TabIndex = 15;
-            this.TName.TypeAll = FensaroTextbox.TypeAll.Text;
+            this.TName.TypeAll = fensaro.TypeAll.Text;
             this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             this.TName.TextChanged += new System.EventHandler(this.TName_TextChanged);
             // 
@@ -613,19 +613,19 @@ namespace Bravara
         internal System.Windows.Forms.ToolStripSeparator toolStripSeparator;
         internal DevComponents.DotNetBar.Controls.GroupPanel GroupPanel2;
         internal DevComponents.DotNetBar.LabelX labelX4;
-        internal FensaroTextbox.TextboxX_fensaroAll TMizanMalekiat;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharhMoshai;
+        internal fensaro.TextboxX_fensaroAll TMizanMalekiat;
+        internal fensaro.TextboxX_fensaroAll TSharhMoshai;
         internal DevComponents.DotNetBar.LabelX labelX16;
         internal DevComponents.DotNetBar.LabelX labelX9;
-        internal FensaroTextbox.TextboxX_fensaroAll TCodeMellki;
+        internal fensaro.TextboxX_fensaroAll TCodeMellki;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChMalekAsli;
         internal DevComponents.DotNetBar.LabelX labelX6;
         internal DevComponents.DotNetBar.LabelX labelX3;
         internal DevComponents.DotNetBar.LabelX LabelX2;
-        internal FensaroTextbox.TextboxX_fensaroAll TLastName;
+        internal fensaro.TextboxX_fensaroAll TLastName;
         internal DevComponents.DotNetBar.LabelX LabelX1;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
-        internal FensaroTextbox.TextboxX_fensaroAll TName;
+        internal fensaro.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TName;
         internal DevComponents.DotNetBar.Controls.ComboBoxEx CoNoesanad;
         internal DevComponents.Editors.ComboItem comboItem1;
         internal DevComponents.Editors.ComboItem comboItem4;
@@ -635,7 +635,7 @@ namespace Bravara
         internal DevComponents.DotNetBar.LabelX labelX11;
         internal DevComponents.DotNetBar.LabelX labelX5;
         internal DevComponents.DotNetBar.LabelX labelX15;
-        internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+        internal fensaro.TextboxX_fensaroAll TSharh;
         internal System.Windows.Forms.ToolStripButton toolStripButton1;
     }
 }

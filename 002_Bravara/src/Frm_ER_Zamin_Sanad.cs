@@ -3,7 +3,7 @@ using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
 using Calriro;
-using FensaroTextbox;
+using fensaro;
 using Miritor;
 using Janus.Windows.GridEX;
 using FarsiMessageBox;

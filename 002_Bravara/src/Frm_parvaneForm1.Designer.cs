@@ -20,7 +20,7 @@ namespace Bravara
 			Janus.Windows.GridEX.GridEXLayout Dg_DesignTimeLayout = new Janus.Windows.GridEX.GridEXLayout();
 			this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
 			this.ButtonX5 = new DevComponents.DotNetBar.ButtonX();
-			this.TDeh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TDeh = new fensaro.TextboxX_fensaroAll();
 			this.LDeh = new DevComponents.DotNetBar.LabelX();
 			this.labelX2 = new DevComponents.DotNetBar.LabelX();
 			this.comboBox1 = new System.Windows.Forms.ComboBox();
@@ -28,18 +28,18 @@ namespace Bravara
 			this.tabControl1 = new DevComponents.DotNetBar.TabControl();
 			this.tabControlPanel1 = new DevComponents.DotNetBar.TabControlPanel();
 			this.labelX6 = new DevComponents.DotNetBar.LabelX();
-			this.TCodeMeli = new FensaroTextbox.TextboxX_fensaroAll();
-			this.TFamili = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TCodeMeli = new fensaro.TextboxX_fensaroAll();
+			this.TFamili = new fensaro.TextboxX_fensaroAll();
 			this.buttonX2 = new DevComponents.DotNetBar.ButtonX();
 			this.buttonX1 = new DevComponents.DotNetBar.ButtonX();
 			this.BtnMohasebe = new DevComponents.DotNetBar.ButtonX();
 			this.labelX5 = new DevComponents.DotNetBar.LabelX();
-			this.TDate = new FensaroTextbox.TextboxX_fensaroAll();
-			this.TSharh = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TDate = new fensaro.TextboxX_fensaroAll();
+			this.TSharh = new fensaro.TextboxX_fensaroAll();
 			this.labelX1 = new DevComponents.DotNetBar.LabelX();
-			this.TName = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TName = new fensaro.TextboxX_fensaroAll();
 			this.labelX3 = new DevComponents.DotNetBar.LabelX();
-			this.TId = new FensaroTextbox.TextboxX_fensaroAll();
+			this.TId = new fensaro.TextboxX_fensaroAll();
 			this.labelX4 = new DevComponents.DotNetBar.LabelX();
 			this.tabItem1 = new DevComponents.DotNetBar.TabItem(this.components);
 			this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
@@ -112,12 +112,12 @@ namespace Bravara
 			this.TDeh.Location = new System.Drawing.Point(555, 3);
 			this.TDeh.MaxLength = 200;
 			this.TDeh.Name = "TDeh";
-			this.TDeh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TDeh.ReadOnly = true;
 			this.TDeh.ShortcutsEnabled = false;
 			this.TDeh.Size = new System.Drawing.Size(417, 20);
 			this.TDeh.TabIndex = 252;
-			this.TDeh.TypeAll = FensaroTextbox.TypeAll.Matni;
+			this.TDeh.TypeAll = fensaro.TypeAll.Matni;
 			this.TDeh.WatermarkText = "انتخاب با F1";
 			this.TDeh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TDeh_KeyDown);
 			// 
@@ -253,12 +253,12 @@ namespace Bravara
 			this.TCodeMeli.Margin = new System.Windows.Forms.Padding(0);
 			this.TCodeMeli.MaxLength = 10;
 			this.TCodeMeli.Name = "TCodeMeli";
-			this.TCodeMeli.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TCodeMeli.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TCodeMeli.ReadOnly = true;
 			this.TCodeMeli.ShortcutsEnabled = false;
 			this.TCodeMeli.Size = new System.Drawing.Size(136, 20);
 			this.TCodeMeli.TabIndex = 6;
-			this.TCodeMeli.TypeAll = FensaroTextbox.TypeAll.CodeMeli;
+			this.TCodeMeli.TypeAll = fensaro.TypeAll.CodeMeli;
 			this.TCodeMeli.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// TFamili
@@ -273,11 +273,11 @@ namespace Bravara
 			this.TFamili.Margin = new System.Windows.Forms.Padding(0);
 			this.TFamili.MaxLength = 50;
 			this.TFamili.Name = "TFamili";
-			this.TFamili.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TFamili.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TFamili.ReadOnly = true;
 			this.TFamili.Size = new System.Drawing.Size(281, 20);
 			this.TFamili.TabIndex = 5;
-			this.TFamili.TypeAll = FensaroTextbox.TypeAll.Matni;
+			this.TFamili.TypeAll = fensaro.TypeAll.Matni;
 			this.TFamili.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TFamili.WatermarkText = "نام خانوادگی";
 			// 
@@ -345,11 +345,11 @@ namespace Bravara
 			this.TDate.Margin = new System.Windows.Forms.Padding(0);
 			this.TDate.MaxLength = 10;
 			this.TDate.Name = "TDate";
-			this.TDate.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TDate.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TDate.ShortcutsEnabled = false;
 			this.TDate.Size = new System.Drawing.Size(136, 20);
 			this.TDate.TabIndex = 3;
-			this.TDate.TypeAll = FensaroTextbox.TypeAll.Tarikh;
+			this.TDate.TypeAll = fensaro.TypeAll.Tarikh;
 			this.TDate.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			// 
 			// TSharh
@@ -362,10 +362,10 @@ namespace Bravara
 			this.TSharh.Margin = new System.Windows.Forms.Padding(0);
 			this.TSharh.MaxLength = 500;
 			this.TSharh.Name = "TSharh";
-			this.TSharh.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+			this.TSharh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TSharh.Size = new System.Drawing.Size(763, 20);
 			this.TSharh.TabIndex = 7;
-			this.TSharh.TypeAll = FensaroTextbox.TypeAll.Matni;
+			this.TSharh.TypeAll = fensaro.TypeAll.Matni;
 			this.TSharh.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TSharh.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TSharh_KeyDown);
 			// 
@@ -392,11 +392,11 @@ namespace Bravara
 			this.TName.Margin = new System.Windows.Forms.Padding(0);
 			this.TName.MaxLength = 50;
 			this.TName.Name = "TName";
-			this.TName.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TName.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TName.ReadOnly = true;
 			this.TName.Size = new System.Drawing.Size(240, 20);
 			this.TName.TabIndex = 4;
-			this.TName.TypeAll = FensaroTextbox.TypeAll.Matni;
+			this.TName.TypeAll = fensaro.TypeAll.Matni;
 			this.TName.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TName.WatermarkText = "نام انتخاب با F1";
 			this.TName.KeyDown += new System.Windows.Forms.KeyEventHandler(this.TName_KeyDown);
@@ -423,11 +423,11 @@ namespace Bravara
 			this.TId.Margin = new System.Windows.Forms.Padding(0);
 			this.TId.MaxLength = 10;
 			this.TId.Name = "TId";
-			this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ejbari;
+			this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TId.ShortcutsEnabled = false;
 			this.TId.Size = new System.Drawing.Size(136, 20);
 			this.TId.TabIndex = 2;
-			this.TId.TypeAll = FensaroTextbox.TypeAll.Adadi;
+			this.TId.TypeAll = fensaro.TypeAll.Adadi;
 			this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
 			this.TId.TextChanged += new System.EventHandler(this.TId_TextChanged);
 			// 
@@ -612,25 +612,25 @@ namespace Bravara
 		internal Janus.Windows.Ribbon.OfficeFormAdorner OfficeFormAdorner1;
 		private DevComponents.DotNetBar.TabControl tabControl1;
 		private DevComponents.DotNetBar.TabControlPanel tabControlPanel1;
-		internal FensaroTextbox.TextboxX_fensaroAll TSharh;
+		internal fensaro.TextboxX_fensaroAll TSharh;
 		internal DevComponents.DotNetBar.LabelX labelX1;
-		internal FensaroTextbox.TextboxX_fensaroAll TName;
+		internal fensaro.TextboxX_fensaroAll TName;
 		internal DevComponents.DotNetBar.LabelX labelX3;
-		internal FensaroTextbox.TextboxX_fensaroAll TId;
+		internal fensaro.TextboxX_fensaroAll TId;
 		internal DevComponents.DotNetBar.LabelX labelX4;
 		private DevComponents.DotNetBar.TabItem tabItem1;
 		private System.Windows.Forms.ToolStripButton ExportExcelButton;
 		internal DevComponents.DotNetBar.LabelX labelX2;
 		private System.Windows.Forms.ComboBox comboBox1;
 		internal DevComponents.DotNetBar.LabelX labelX5;
-		internal FensaroTextbox.TextboxX_fensaroAll TDate;
+		internal fensaro.TextboxX_fensaroAll TDate;
 		internal DevComponents.DotNetBar.ButtonX buttonX2;
 		internal DevComponents.DotNetBar.ButtonX buttonX1;
 		internal DevComponents.DotNetBar.ButtonX BtnMohasebe;
-		internal FensaroTextbox.TextboxX_fensaroAll TFamili;
+		internal fensaro.TextboxX_fensaroAll TFamili;
 		internal DevComponents.DotNetBar.LabelX labelX6;
-		internal FensaroTextbox.TextboxX_fensaroAll TCodeMeli;
-		internal FensaroTextbox.TextboxX_fensaroAll TDeh;
+		internal fensaro.TextboxX_fensaroAll TCodeMeli;
+		internal fensaro.TextboxX_fensaroAll TDeh;
 		internal DevComponents.DotNetBar.LabelX LDeh;
 		internal DevComponents.DotNetBar.ButtonX ButtonX5;
 	}

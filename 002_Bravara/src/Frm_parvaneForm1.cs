@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Data;
 
 using System.Windows.Forms;
-using FensaroTextbox; 
+using fensaro; 
 using FarsiMessageBox;
 using DevComponents.Editors;
 using DevComponents.Editors.DateTimeAdv;

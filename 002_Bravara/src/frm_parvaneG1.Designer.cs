@@ -34,11 +34,11 @@ namespace Bravara
             this.OfficeFormAdorner1 = new Janus.Windows.Ribbon.OfficeFormAdorner(this.components);
             this.miniToolStrip = new System.Windows.Forms.BindingNavigator(this.components);
             this.PanelEx1 = new DevComponents.DotNetBar.PanelEx();
-            this.t2 = new ChekadTextbox.TextboxX_chekadAll();
+            this.t2 = new fensaro.TextboxX_chekadAll();
             this.labelX2 = new DevComponents.DotNetBar.LabelX();
-            this.t1 = new ChekadTextbox.TextboxX_chekadAll();
+            this.t1 = new fensaro.TextboxX_chekadAll();
             this.labelX1 = new DevComponents.DotNetBar.LabelX();
-            this.TDeh = new ChekadTextbox.TextboxX_chekadAll();
+            this.TDeh = new fensaro.TextboxX_chekadAll();
             this.LDeh = new DevComponents.DotNetBar.LabelX();
             this.Dg = new Janus.Windows.GridEX.GridEX();
             this.BindingNavigator1 = new System.Windows.Forms.BindingNavigator(this.components);
@@ -125,11 +125,11 @@ namespace Bravara
             this.t2.Location = new System.Drawing.Point(746, 0);
             this.t2.MaxLength = 200;
             this.t2.Name = "t2";
-            this.t2.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Shomare;
+            this.t2.NoeEjbariAll = fensaro.NoeEjbariAll.Shomare;
             this.t2.ShortcutsEnabled = false;
             this.t2.Size = new System.Drawing.Size(104, 20);
             this.t2.TabIndex = 258;
-            this.t2.TypeAll = ChekadTextbox.TypeAll.Datepersian;
+            this.t2.TypeAll = fensaro.TypeAll.DatePersian;
             this.t2.WordWrap = false;
             this.t2.KeyUp += new System.Windows.Forms.KeyEventHandler(this.t2_KeyUp);
             // 
@@ -155,11 +155,11 @@ namespace Bravara
             this.t1.Location = new System.Drawing.Point(871, 1);
             this.t1.MaxLength = 200;
             this.t1.Name = "t1";
-            this.t1.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.Shomare;
+            this.t1.NoeEjbariAll = fensaro.NoeEjbariAll.Shomare;
             this.t1.ShortcutsEnabled = false;
             this.t1.Size = new System.Drawing.Size(104, 20);
             this.t1.TabIndex = 256;
-            this.t1.TypeAll = ChekadTextbox.TypeAll.Datepersian;
+            this.t1.TypeAll = fensaro.TypeAll.DatePersian;
             this.t1.WordWrap = false;
             this.t1.KeyUp += new System.Windows.Forms.KeyEventHandler(this.t1_KeyUp);
             // 
@@ -185,12 +185,12 @@ namespace Bravara
             this.TDeh.Location = new System.Drawing.Point(349, 223);
             this.TDeh.MaxLength = 200;
             this.TDeh.Name = "TDeh";
-            this.TDeh.NoeEjbariAll = ChekadTextbox.NoeEjbariAll.all;
+            this.TDeh.NoeEjbariAll = fensaro.NoeEjbariAll.ALL;
             this.TDeh.ReadOnly = true;
             this.TDeh.ShortcutsEnabled = false;
             this.TDeh.Size = new System.Drawing.Size(417, 20);
             this.TDeh.TabIndex = 254;
-            this.TDeh.TypeAll = ChekadTextbox.TypeAll.InPutPersian;
+            this.TDeh.TypeAll = fensaro.TypeAll.InPutPersian;
             this.TDeh.Visible = false;
             // 
             // 
@@ -420,14 +420,14 @@ namespace Bravara
         private System.Windows.Forms.ToolStripButton toolStripButton2;
 
 
-        internal ChekadTextbox.TextboxX_chekadAll TDeh;
+        internal fensaro.TextboxX_chekadAll TDeh;
         internal DevComponents.DotNetBar.LabelX LDeh;
 
         private System.Windows.Forms.ToolStripButton ExportExcelButton;
 
-        internal ChekadTextbox.TextboxX_chekadAll t2;
+        internal fensaro.TextboxX_chekadAll t2;
         internal DevComponents.DotNetBar.LabelX labelX2;
-        internal ChekadTextbox.TextboxX_chekadAll t1;
+        internal fensaro.TextboxX_chekadAll t1;
         internal DevComponents.DotNetBar.LabelX labelX1;
     }
 }

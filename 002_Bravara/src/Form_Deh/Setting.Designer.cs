@@ -25,7 +25,7 @@ namespace Bravara.Form_Deh
             this.PayF3 = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.TakF3 = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.labelX5 = new DevComponents.DotNetBar.LabelX();
-            this.TId = new FensaroTextbox.TextboxX_fensaroAll();
+            this.TId = new fensaro.TextboxX_fensaroAll();
             this.KolDeh = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.N_A5 = new DevComponents.DotNetBar.Controls.CheckBoxX();
             this.N_A4 = new DevComponents.DotNetBar.Controls.CheckBoxX();
@@ -52,7 +52,7 @@ namespace Bravara.Form_Deh
             this.toolStripButton5 = new System.Windows.Forms.ToolStripButton();
             this.toolStripSeparator3 = new System.Windows.Forms.ToolStripSeparator();
             this.labelX8 = new DevComponents.DotNetBar.LabelX();
-            this.Serial_Parvane = new FensaroTextbox.TextboxX_fensaroAll();
+            this.Serial_Parvane = new fensaro.TextboxX_fensaroAll();
             this.PanelEx1.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.bindingNavigator2)).BeginInit();
             this.bindingNavigator2.SuspendLayout();
@@ -193,11 +193,11 @@ namespace Bravara.Form_Deh
             this.TId.Location = new System.Drawing.Point(453, 408);
             this.TId.MaxLength = 9;
             this.TId.Name = "TId";
-            this.TId.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.TId.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.TId.ShortcutsEnabled = false;
             this.TId.Size = new System.Drawing.Size(108, 20);
             this.TId.TabIndex = 319;
-            this.TId.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.TId.TypeAll = fensaro.TypeAll.Adad;
             this.TId.Visible = false;
             this.TId.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
@@ -504,11 +504,11 @@ namespace Bravara.Form_Deh
             this.Serial_Parvane.Location = new System.Drawing.Point(420, 305);
             this.Serial_Parvane.MaxLength = 20;
             this.Serial_Parvane.Name = "Serial_Parvane";
-            this.Serial_Parvane.NoeEjbariAll = FensaroTextbox.NoeEjbariAll.Ekhtiari;
+            this.Serial_Parvane.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
             this.Serial_Parvane.ShortcutsEnabled = false;
             this.Serial_Parvane.Size = new System.Drawing.Size(108, 20);
             this.Serial_Parvane.TabIndex = 327;
-            this.Serial_Parvane.TypeAll = FensaroTextbox.TypeAll.Adad;
+            this.Serial_Parvane.TypeAll = fensaro.TypeAll.Adad;
             this.Serial_Parvane.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
             // 
             // Setting
@@ -561,7 +561,7 @@ namespace Bravara.Form_Deh
         internal DevComponents.DotNetBar.Controls.CheckBoxX N_A4;
         internal DevComponents.DotNetBar.Controls.CheckBoxX KolDeh;
         internal DevComponents.DotNetBar.LabelX labelX5;
-        internal FensaroTextbox.TextboxX_fensaroAll TId;
+        internal fensaro.TextboxX_fensaroAll TId;
         internal DevComponents.DotNetBar.Controls.CheckBoxX TakF3;
         internal DevComponents.DotNetBar.Controls.CheckBoxX PayF3;
         internal DevComponents.DotNetBar.Controls.CheckBoxX ChapD;
@@ -569,6 +569,6 @@ namespace Bravara.Form_Deh
         internal DevComponents.DotNetBar.Controls.CheckBoxX ZaribFlag;
         internal DevComponents.DotNetBar.LabelX labelX7;
         internal DevComponents.DotNetBar.LabelX labelX8;
-        internal FensaroTextbox.TextboxX_fensaroAll Serial_Parvane;
+        internal fensaro.TextboxX_fensaroAll Serial_Parvane;
     }
 }
