@@ -4,20 +4,10 @@ namespace Bravara {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    [global::System.Serializable()]
-    [global::System.ComponentModel.DesignerCategoryAttribute("code")]
-    [global::System.ComponentModel.ToolboxItem(true)]
-    [global::System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema")]
-    [global::System.Xml.Serialization.XmlRootAttribute("DataSetParvane")]
-    [global::System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")]
-    [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
     public partial class DataSetParvane : global::System.Data.DataSet {
         /// <summary>
         ///Represents the strongly named DataTable class.
         ///</summary>
-        [global::System.Serializable()]
-        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
-        [global::System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")]
         public partial class H_Table_Parvane4DataTable : global::System.Data.TypedTableBase<H_Table_Parvane4Row> {
             
             private global::System.Data.DataColumn columnId;
@@ -1081,14 +1071,6 @@ namespace Bravara {
         [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
         [global::System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")]
         public partial class H_Table_Parvane2DataTable : global::System.Data.TypedTableBase<H_Table_Parvane2Row> {
-            
-            private H_Table_Parvane2RowChangeEventHandler H_Table_Parvane2RowChanging;
-            
-            private H_Table_Parvane2RowChangeEventHandler H_Table_Parvane2RowChanged;
-            
-            private H_Table_Parvane2RowChangeEventHandler H_Table_Parvane2RowDeleting;
-            
-            private H_Table_Parvane2RowChangeEventHandler H_Table_Parvane2RowDeleted;
             
             [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
             protected override void OnRowChanged(global::System.Data.DataRowChangeEventArgs e) {

@@ -2,21 +2,12 @@ namespace Bravara {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    [global::System.Serializable()]
-    [global::System.ComponentModel.DesignerCategoryAttribute("code")]
-    [global::System.ComponentModel.ToolboxItem(true)]
-    [global::System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema")]
-    [global::System.Xml.Serialization.XmlRootAttribute("DataSetParvane")]
-    [global::System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")]
-    [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
     public partial class DataSetParvane : global::System.Data.DataSet {
         /// <summary>
         ///Represents strongly named DataRow class.
         ///</summary>
-        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
         public partial class amzakonadeganTraraheSazeRow : global::System.Data.DataRow {
             
-            private amzakonadeganTraraheSazeDataTable tableamzakonadeganTraraheSaze;
 
             [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
             public string amzakonade {
@@ -487,7 +478,6 @@ namespace Bravara {
         /// <summary>
         ///Represents strongly named DataRow class.
         ///</summary>
-        [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")]
         public partial class H_Table_ParvaneRow : global::System.Data.DataRow {
             
             private H_Table_ParvaneDataTable tableH_Table_Parvane;

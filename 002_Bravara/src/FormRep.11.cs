@@ -43,7 +43,7 @@ namespace Bravara
                 , ClsFunction.con);
             // The signatory tables are always read from the local connection, even when permits
             // live online.
-            AddAmzakonadeganParameters(sdaTedad2.SelectCommand);
+            AddSignatoryParameters(sdaTedad2.SelectCommand);
             sdaTedad2.Fill(ds1.Tables["amzakonadeganDehyar"]);
 
 
@@ -57,7 +57,7 @@ namespace Bravara
                  " and code_dy=@code_dy" +
                 " ORDER BY date_ta DESC"
                 , ClsFunction.con);
-            AddAmzakonadeganParameters(sdaTedad3.SelectCommand);
+            AddSignatoryParameters(sdaTedad3.SelectCommand);
             sdaTedad3.Fill(ds1.Tables["amzakonadeganNazer"]);
 
             SqlDataAdapter sdaTedad4 = new SqlDataAdapter();
@@ -70,7 +70,7 @@ namespace Bravara
                  " and code_dy=@code_dy" +
                 " ORDER BY date_ta DESC"
                 , ClsFunction.con);
-            AddAmzakonadeganParameters(sdaTedad4.SelectCommand);
+            AddSignatoryParameters(sdaTedad4.SelectCommand);
             sdaTedad4.Fill(ds1.Tables["amzakonadeganMemari"]);
 
             SqlDataAdapter sdaTedad5 = new SqlDataAdapter();
@@ -83,7 +83,7 @@ namespace Bravara
                  " and code_dy=@code_dy" +
                 " ORDER BY date_ta DESC"
                 , ClsFunction.con);
-            AddAmzakonadeganParameters(sdaTedad5.SelectCommand);
+            AddSignatoryParameters(sdaTedad5.SelectCommand);
             sdaTedad5.Fill(ds1.Tables["amzakonadeganTraraheSaze"]);
 
             SqlDataAdapter sdaTedad6 = new SqlDataAdapter();
@@ -96,7 +96,7 @@ namespace Bravara
               " and code_dy=@code_dy" +
              " ORDER BY date_ta DESC"
              , ClsFunction.con);
-            AddAmzakonadeganParameters(sdaTedad6.SelectCommand);
+            AddSignatoryParameters(sdaTedad6.SelectCommand);
             sdaTedad6.Fill(ds1.Tables["amzakonadeganNazer1"]);
 
             SqlDataAdapter sdaTedad7 = new SqlDataAdapter();
@@ -109,7 +109,7 @@ namespace Bravara
              " and code_dy=@code_dy" +
             " ORDER BY date_ta DESC"
             , ClsFunction.con);
-            AddAmzakonadeganParameters(sdaTedad7.SelectCommand);
+            AddSignatoryParameters(sdaTedad7.SelectCommand);
             sdaTedad7.Fill(ds1.Tables["amzakonadeganMali"]);
             #endregion
 
@@ -270,28 +270,6 @@ namespace Bravara
 
 
 
-        }
-
-        private void AddAmzakonadeganParameters(SqlCommand command)
-        {
-            // Null values are sent as empty strings, which match no signatory row rather than
-            // raising a parameter error.
-            command.Parameters.AddWithValue("@date_roze", Fensaro.set_data.date_roze ?? "");
-            command.Parameters.AddWithValue("@code_a", ClsFunction.code_a ?? "");
-            command.Parameters.AddWithValue("@code_sh", ClsFunction.code_sh ?? "");
-            command.Parameters.AddWithValue("@code_b", ClsFunction.code_b ?? "");
-            command.Parameters.AddWithValue("@code_da", ClsFunction.code_da ?? "");
-            // @code_dy for signatories comes from code_dya, while the permit queries use code_dy;
-            // the two are separate values.
-            command.Parameters.AddWithValue("@code_dy", ClsFunction.code_dya ?? "");
-        }
-
-        private void AddParvaneParameters(SqlCommand command, string Id)
-        {
-            // code_dy is converted and trimmed the same way here and in the record selection
-            // formula, so the query and the report filter agree.
-            command.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
-            command.Parameters.AddWithValue("@id", Id ?? "");
         }
 
         #endregion

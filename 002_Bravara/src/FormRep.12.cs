@@ -8,15 +8,6 @@ namespace Bravara
 {
     public partial class FormRep : Form
     {
-        private static void AddAmzakonadeganParameters(SqlCommand cmd)
-        {
-            cmd.Parameters.AddWithValue("@date_roze", Fensaro.set_data.date_roze);
-            cmd.Parameters.AddWithValue("@code_a", ClsFunction.code_a);
-            cmd.Parameters.AddWithValue("@code_sh", ClsFunction.code_sh);
-            cmd.Parameters.AddWithValue("@code_b", ClsFunction.code_b);
-            cmd.Parameters.AddWithValue("@code_da", ClsFunction.code_da);
-            cmd.Parameters.AddWithValue("@code_dya", ClsFunction.code_dya);
-        }
 
         /// <summary>
         /// The string arguments and noeprint are not read; the report parameters come from

@@ -15,15 +15,6 @@ namespace Bravara
 {
     public partial class FormRep : Form
     {
-        /// <summary>
-        /// Every permit table is filtered by both village code and id, which shows that the id
-        /// alone does not pick out one permit across villages.
-        /// </summary>
-        private static void AddParvaneParameters(SqlCommand command, string id)
-        {
-            command.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
-            command.Parameters.AddWithValue("@Id", id);
-        }
 
         private static void AddAmzaParameters(SqlCommand command)
         {

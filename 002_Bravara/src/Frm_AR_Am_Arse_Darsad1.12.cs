@@ -9,57 +9,6 @@ namespace Bravara
     public partial class Frm_AR_Am_Arse_Darsad1 : System.Windows.Forms.Form
     {
         #region Define
-        internal System.Windows.Forms.ToolStripButton SaveButton;
-        internal System.Windows.Forms.ToolStripButton DeleteButton;
-        internal System.Windows.Forms.ToolStripButton NewButton;
-        internal System.Windows.Forms.ToolStripButton EditButton;
-        private TabItem tabItem5;
-        internal Janus.Windows.GridEX.GridEX Dg;
-        internal fensaro.TextboxX_chekadAll TName;
-        internal fensaro.TextboxX_chekadAll TSharh;
-        internal fensaro.TextboxX_chekadAll TId;
-        public DevComponents.DotNetBar.TabControl tab1;
-        private TabItem tabItem4;
-        internal fensaro.TextboxX_chekadAll Sharh;
-        private TabItem tabItem8;
-        private TabItem tabItem10;
-        private TabItem tabItem12;
-        private TabItem tabItem13;
-        private TabItem tabItem16;
-        private TabItem tabItem18;
-        private TabItem tabItem19;
-        private TabItem tabItem22;
-        private TabItem tabItem24;
-        private TabItem tabItem23;
-        internal Janus.Windows.GridEX.GridEX DgGateD;
-        internal fensaro.TextboxX_chekadAll TMabJarime;
-        internal fensaro.TextboxX_chekadAll TDateTaA1;
-        internal fensaro.TextboxX_chekadAll TDateAsA1;
-        internal fensaro.TextboxX_chekadAll TMOhitBTa;
-        internal fensaro.TextboxX_chekadAll TMOhitBAs;
-        internal fensaro.TextboxX_chekadAll TSharhGderakht;
-        internal fensaro.TextboxX_chekadAll TMabAsle;
-        private ComboBox Co1;
-        private TabItem tabItem28;
-        private TabItem tabItem29;
-        internal fensaro.TextboxX_chekadAll TDateAs14;
-        internal Janus.Windows.GridEX.GridEX Dg13;
-        internal fensaro.TextboxX_chekadAll TDateTa13;
-        internal fensaro.TextboxX_chekadAll TDateAs13;
-        internal fensaro.TextboxX_chekadAll TZarib13;
-        internal fensaro.TextboxX_chekadAll TSharh13;
-        internal Janus.Windows.GridEX.GridEX Dg14;
-        internal fensaro.TextboxX_chekadAll TMetraShTa14;
-        internal fensaro.TextboxX_chekadAll TMetraShAs14;
-        internal fensaro.TextboxX_chekadAll Tzarib14;
-        internal fensaro.TextboxX_chekadAll TDateTa14;
-        internal fensaro.TextboxX_chekadAll TSharh14;
-        private TabItem tabItem32;
-        private TabItem tabItem34;
-        private TabItem tabItem36;
-        public int CodeList;
-        public string ZaribFlag;
-        DataTable dtr;
         #endregion
         #region Event
         //***************Edit

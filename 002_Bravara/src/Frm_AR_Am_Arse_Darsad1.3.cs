@@ -10,8 +10,6 @@ namespace Bravara
     {
         #region public
         #endregion
-        internal fensaro.TextboxX_fensaroAll TDeh;
-        private System.ComponentModel.IContainer components = null;
         public int dgcount = 0; public int CodeList = 0;
         public string ZaribFlag = "0";
         private string flagC = "0";

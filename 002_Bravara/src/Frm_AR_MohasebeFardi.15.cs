@@ -9,16 +9,6 @@ namespace Bravara
         #region "Grid Show"
 
         /// <summary>
-        /// Escapes a value for a SQL string literal by doubling each single quote, so O'Neil
-        /// becomes O''Neil and the quote cannot end the literal. A null value becomes an empty
-        /// string, so the query still gets a well-formed literal.
-        /// </summary>
-        private static string SqlText(string value)
-        {
-            return value == null ? "" : value.Replace("'", "''");
-        }
-
-        /// <summary>
         /// Loads the records of fee category 16 for the selected fee and this office, turns the
         /// stored codes into labels, and binds the result read-only to Dg16. The dgshow17 to
         /// dgshow23 methods follow the same steps, but their column positions and code lists

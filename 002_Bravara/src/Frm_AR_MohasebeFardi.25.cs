@@ -15,19 +15,13 @@ namespace Bravara
         /// <summary>
         /// Set after each save; 1 means the last save inserted a new record.
         /// </summary>
-        public int dgcount;
-        public string CodeKhanevar;
-        public string IdShaksh;
         /// <summary>
         /// Household code and person id for this variant, filled from outside and written as they
         /// are into the record.
         /// </summary>
-        public string CodeKhanevar20;
-        public string IdShaksh20;
 
 
 
-        public string Sharh_save_delete;
         public void Save20()
         {
             DataTable dt = new DataTable();

@@ -9,10 +9,6 @@ namespace Bravara
 {
     public partial class Frm_AR_Mohasebea : Form
     {
-        private static string SqlText(string value)
-        {
-            return value == null ? "" : value.Replace("'", "''");
-        }
 
         private void TName_TextChanged(object sender, EventArgs e)
         {

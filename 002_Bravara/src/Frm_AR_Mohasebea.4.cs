@@ -7,14 +7,6 @@ namespace Bravara
 {
     public partial class Frm_AR_Mohasebea : Form
     {
-        /// <summary>
-        /// Doubles single quotes so the value can sit inside a quoted SQL literal. A null value
-        /// stays null.
-        /// </summary>
-        static string SqlText(string value)
-        {
-            return value == null ? null : value.Replace("'", "''");
-        }
 
         public void MohasebeZirFormul(string DateShoro, string DatePayan, string formul, string MabnayeMohasebe, string codekhanevar, string codefard,
             string CodeZamin , string CodeAmOm , string CodeAmKh

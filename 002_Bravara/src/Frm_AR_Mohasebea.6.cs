@@ -10,12 +10,6 @@ namespace Bravara
     public partial class Frm_AR_Mohasebea : Form
     {
         //User defined fun 
-        private static string SqlText(string value)
-        {
-            // Doubles single quotes so the value can sit inside a quoted SQL literal. A null value
-            // becomes an empty string.
-            return value == null ? "" : value.Replace("'", "''");
-        }
         /// <summary>
         /// Runs after every cell edit. It reads the edited row, rejects bad totals or dates, stores
         /// the row and then recomputes and stores ArzeshAfzode for the whole run. An empty cell
