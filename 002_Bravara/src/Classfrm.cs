@@ -83,11 +83,11 @@ namespace Bravara
         public static Frm_parvaneA SFrm_parvane = new Frm_parvaneA();
         public static Frm_parvane1 SFrm_parvane1=new Frm_parvane1();
         public static Frm_parvaneForm1 SFrm_parvaneForm= new Frm_parvaneForm1();
-        public static Frm_parvaneForm2 SFrm_parvaneForm2 = new Frm_parvaneForm2();
-        public static Frm_parvaneForm3 SFrm_parvaneForm3 = new Frm_parvaneForm3();
+        public static Frm_parvaneForm1 SFrm_parvaneForm2 = new Frm_parvaneForm1();
+        public static Frm_parvaneForm1 SFrm_parvaneForm3 = new Frm_parvaneForm1();
        
         public static Miritor.Form_zamayemDeh SForm_zamayemDeh = new Miritor.Form_zamayemDeh();
-        public static FrmTanzimat  SFrmTanzimat=new FrmTanzimat();
+        public static Form_Deh.Setting  SFrmTanzimat=new Form_Deh.Setting();
         /// <summary>
         /// new DateTime() is DateTime.MinValue. Until something assigns this field, it holds that
         /// value and not a real date.

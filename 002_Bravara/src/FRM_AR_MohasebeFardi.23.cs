@@ -12,7 +12,6 @@ using System.Data.Sql;
 using System.Data.SqlClient;
 using DevComponents.DotNetBar;
 using Janus.Windows.UI;
-using Fensaro.HesabdariFunctions;
 namespace Bravara
 {
     public partial class Frm_AR_MohasebeFardi : Form

@@ -3,8 +3,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using fensaro;
-using FensaroEshterakDBDataSetTableAdapters;
-using FensaroTamasDataSetTableAdapters;
 
 
 using DevComponents.DotNetBar;

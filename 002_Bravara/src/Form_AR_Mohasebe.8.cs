@@ -12,7 +12,6 @@ using Janus.Windows.UI.StatusBar;
 using System.Drawing.Drawing2D;
 using System.Text;
 using System.Diagnostics.Eventing.Reader;
-using Fensaro_Client;
 using System.Data.SqlClient;
 using DevComponents.DotNetBar;
 using System.Drawing.Printing;
@@ -23,13 +22,10 @@ using Janus.Windows.UI.Dock;
 using System.Data.OleDb;
 
 using Microsoft.Win32;
-using INOInterface.ReceiveRequestsService;
 
 using Newtonsoft.Json;
 using Newtonsoft.Json.Converters;
 using Janus.Data;
-using DataAccessDotNet;
-using DataAccessDotNet.AccessObjectLayer;
 using Janus.Windows.UI.CommandBars;
 using DevComponents.DotNetBar.Controls;
 using Microsoft.Win32.SafeHandles;

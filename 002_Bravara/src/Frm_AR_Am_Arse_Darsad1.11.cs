@@ -2,7 +2,6 @@ using System;
 using System.Data;
 using System.Windows.Forms;
 using Fensaro;
-using FensaroControl;
 using fensaro;
 using DevComponents.DotNetBar.Controls;
 
@@ -74,8 +73,8 @@ namespace Bravara
                        "('" + ClsFunction.MaxIdBedomDeh("Table_ER_ZarayebOr", "", "  and NoeZarib='" + CodeList + "'") + "',N'" + CodeList + "','" + ClsFunction.code_dy + "',  '" + DarsadZ.Text.Replace("'", "''") + "','" + Tarikh_Az.Text.Replace("'", "''") + "','" + Tarikh_Ta.Text.Replace("'", "''") + "',N'" + ClsFunction.toPersianSQL(SharhZA.Text.Trim()) + "')  ");
 
                     string Il_Id = ClsFunction.IdKarbar;
-                    string IL_Tarikh_Sabt = ClsFunction.MiladiToShamsi(FensaroControl.Classfrm.dRemoteDate.Year.ToString(), FensaroControl.Classfrm.dRemoteDate.Month.ToString(), FensaroControl.Classfrm.dRemoteDate.Day.ToString());
-                    string IL_Saat_Sabt = FensaroControl.Classfrm.dRemoteDate.Hour.ToString() + ":" + FensaroControl.Classfrm.dRemoteDate.Minute.ToString() + ":" + FensaroControl.Classfrm.dRemoteDate.Second;
+                    string IL_Tarikh_Sabt = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
+                    string IL_Saat_Sabt = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
                     ClsFunction.Amalkard(Il_Id, IL_Tarikh_Sabt, IL_Saat_Sabt, "ثبت", "دهیاری", this.Text.Trim(), Sharh_save_deleteDaftarche, "");
                     Sharh_save_deleteDaftarche = "";
                     dgcount = 1;
@@ -172,8 +171,8 @@ namespace Bravara
                         ", " + ClsFunction.Val(MablaghD.Text).ToString() + ", 0 , N'" + SharhD.Text.Replace("'", "''") + "','" + ClsFunction.code_dy + "' )");
 
                     string Il_Id = ClsFunction.IdKarbar;
-                    string IL_Tarikh_Sabt = ClsFunction.MiladiToShamsi(FensaroControl.Classfrm.dRemoteDate.Year.ToString(), FensaroControl.Classfrm.dRemoteDate.Month.ToString(), FensaroControl.Classfrm.dRemoteDate.Day.ToString());
-                    string IL_Saat_Sabt = FensaroControl.Classfrm.dRemoteDate.Hour.ToString() + ":" + FensaroControl.Classfrm.dRemoteDate.Minute.ToString() + ":" + FensaroControl.Classfrm.dRemoteDate.Second;
+                    string IL_Tarikh_Sabt = ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString());
+                    string IL_Saat_Sabt = Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second;
                     ClsFunction.Amalkard(Il_Id, IL_Tarikh_Sabt, IL_Saat_Sabt, "ثبت", "دهیاری", this.Text.Trim(), Sharh_save_deleteDaftarche, "");
                     Sharh_save_deleteDaftarche = "";
                     dgcount = 1;

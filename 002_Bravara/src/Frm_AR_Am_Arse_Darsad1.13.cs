@@ -3,10 +3,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using Janus.Windows.GridEX;
-using Fensaro_most_dehyari;
-using Calriro;
 using System.Data.SqlClient;
-using Fensaro_most_darmani;
 using System.Data.OleDb;
 
 namespace Bravara

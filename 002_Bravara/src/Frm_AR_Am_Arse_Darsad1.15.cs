@@ -7,13 +7,11 @@ using DevComponents.DotNetBar;
 using FarsiMessageBox;
 using System.Drawing.Drawing2D;
 using System.Runtime.Serialization.Formatters.Binary;
-using Fensaro.InOut;
 using System.Linq;
 using System.Data.SqlClient;
 using DevComponents.Editors;
 using Janus.Windows.GridEX;
 using System.Net.Mail;
-using DocumentFormat.OpenXml.Spreadsheet;
 
 namespace Bravara
 {

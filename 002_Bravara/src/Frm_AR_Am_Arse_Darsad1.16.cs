@@ -20,15 +20,13 @@ using FarsiMessageBox;
 using Fensaro;
 using Janus.Windows.Common;
 using System.Net.Mail;
-using FensaroMessageBox;
-using FensaroPicture;
 using System.Diagnostics;
 using Janus.Windows.UI.Tab;
 using System.Windows.Forms.VisualStyles;
 using Microsoft.Office.Interop.Word;
 using System.Web.Services;
 using Janus.Windows.UI.CommandBars;
-using static ClsFunction;
+using static Bravara.ClsFunction;
 using CrystalDecisions.ReportSource;
 namespace Bravara
 {

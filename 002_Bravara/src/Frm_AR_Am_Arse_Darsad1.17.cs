@@ -1,4 +1,3 @@
-using CControl;
 using System;
 using System.Data;
 using System.Drawing;

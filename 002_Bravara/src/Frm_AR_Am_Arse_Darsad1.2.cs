@@ -7,7 +7,6 @@ using System.Text;
 using System.Windows.Forms;
 using Word = Microsoft.Office.Interop.Word;
 using System.Data.SqlClient;
-using TextboxX_fensaroAllDeh;
 
 namespace Bravara
 {

@@ -5,7 +5,6 @@ using fensaro;
 using DevComponents.DotNetBar.Controls;
 using FarsiMessageBox;
 using Fensaro;
-using Calriro;
 using Miritor;
 using Microsoft.VisualBasic.CompilerServices;
 namespace Bravara

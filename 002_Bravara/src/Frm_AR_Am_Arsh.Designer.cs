@@ -2,7 +2,6 @@ using System;
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
-using Fensaro.Classes;
 using fensaro;
 using Janus.Windows.GridEX;
 using Janus.Windows.GridEX.EditControls;

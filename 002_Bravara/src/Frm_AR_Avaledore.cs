@@ -7,7 +7,6 @@ using System.Windows.Forms;
 using System.IO;
 using System.Xml.Linq;
 using FarsiMessageBox;
-using FensaroMessageBONE;
 
 namespace Bravara
 {

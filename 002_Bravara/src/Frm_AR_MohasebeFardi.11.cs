@@ -4,7 +4,6 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Forms;
 using System.Data.OleDb;
-using ClassTextBox;
 using Janus.Windows.GridEX;
 
 namespace Bravara

@@ -3,9 +3,7 @@ using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
 using System.Data.SqlClient;
-using fensaro_class_arz_hesab1;
 using Fensaro;
-using sms_class;
 using Janus.Windows.GridEX;
 namespace Bravara {
     public partial class Frm_AR_MohasebeFardi : Form

@@ -4,8 +4,6 @@ using System.Data;
 using System.Data.SqlClient;
 using System.Net.Mail;
 using Miritor;
-using CalriRo;
-using WIA;
 using Janus.Windows.GridEX.EditControls;
 using System.Drawing.Drawing2D;
 using System.Web;

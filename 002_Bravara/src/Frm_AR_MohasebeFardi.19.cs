@@ -6,9 +6,7 @@ namespace Bravara
     using DevComponents.DotNetBar.Controls;
     using Janus.Windows.GridEX;
     using Janus.Windows.GridEX.EditControls;
-    using Chekad_FariableGlobal;
     using System.Data.SqlClient;
-    using PersianDateControls;
 
     public partial class Frm_AR_MohasebeFardi : Form
     {

@@ -1,5 +1,3 @@
-using FensaroControls;
-using FensaroSendEmail;
 using DevComponents.DotNetBar;
 using Janus.Windows.EditControls;
 using Janus.Windows.GridEX;

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using fensaro;
 using Fensaro;
 using FarsiMessageBox;
-using FarsiRichTextBox;
 using System.Data.SqlClient;
 using System.Security.Cryptography;
 namespace Bravara

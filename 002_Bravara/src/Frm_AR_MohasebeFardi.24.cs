@@ -18,15 +18,11 @@ using DevComponents.DotNetBar.Controls;
 
 using System.Drawing.Drawing2D;
 using System.Drawing.Printing;
-using CrystalReport;
-using MyLibrary;
 using Microsoft.Office.Interop.Word;
-using ClassSmsVorodOrYrouj;
 
 
 using System.Security.Cryptography;
 
-using CalriRoounting;
 
 namespace Bravara
 {

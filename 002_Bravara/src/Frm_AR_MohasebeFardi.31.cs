@@ -6,10 +6,8 @@ using System.Data.SqlClient;
 using Janus.Windows.GridEX;
 using Microsoft.Office.Interop.Word;
 using Word = Microsoft.Office.Interop.Word;
-using DateConverter;
 using Janus.Windows.GridEX.EditControls;
 using Janus.Windows.CalendarCombo;
-using DocumentFormat.OpenXml.Spreadsheet;
 using Janus.Data;
 using DevComponents.AdvTree;
 namespace Bravara

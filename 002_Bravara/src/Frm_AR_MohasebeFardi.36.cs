@@ -5,8 +5,6 @@ using Miritor;
 using Bravara;
 using fensaro;
 using Janus.Windows.GridEX;
-using Fensaro_MahasebeBardaripardakht;
-using fensaro_AllForm;
 using calriro;
 
 

@@ -9,7 +9,6 @@ using System.Net.Mail;
 using System.Data.SqlClient;
 using System.Security.Principal;
 using System.Windows.Forms.VisualStyles;
-using WIA;
 using Microsoft.Win32;
 using CrystalDecisions.CrystalReports.Engine;
 using CrystalDecisions.Shared;

@@ -1,4 +1,4 @@
-using Classfrm;
+using static Bravara.Classfrm;
 using System;
 using System.Data;
 using System.Windows.Forms;

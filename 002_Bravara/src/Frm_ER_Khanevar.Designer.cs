@@ -11,7 +11,6 @@ using System.Drawing;
 using System.Drawing.Printing;
 using System.Security.Cryptography;
 using System.Security.Principal;
-using WIA;
 using DevComponents.DotNetBar.Rendering;
 using ZXing;
 using ZXing.Common;

@@ -10,7 +10,6 @@ using System.Data;
 using System.Drawing.Printing;
 using System.Security.Cryptography;
 using System.Security.Principal;
-using WIA;
 using DevComponents.DotNetBar.Rendering;
 using ZXing;
 using ZXing.Common;

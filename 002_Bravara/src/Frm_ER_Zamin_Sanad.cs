@@ -2,7 +2,6 @@ using System;
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
-using Calriro;
 using fensaro;
 using Miritor;
 using Janus.Windows.GridEX;
