@@ -6,9 +6,6 @@ Partial Public Class C_Frm_Ep_Bime
     ''' Doubles every single quote so the value stays one literal when placed between quotes in SQL
     ''' text, e.g. a'b becomes a''b.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
     ''' <summary>
     ''' Saves the entry for the current employee and the six set_data codes, keyed by effective

@@ -14,9 +14,6 @@ Partial Public Class C_Frm_Ep_Bime
     ''' Doubles each single quote so a value cannot end the quoted SQL literal it is placed in, e.g.
     ''' O'Neil becomes O''Neil. Only quotes are changed.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
 #Region "نوع بیمه"
     ''' <summary>

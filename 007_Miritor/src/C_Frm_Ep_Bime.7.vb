@@ -10,9 +10,6 @@ Partial Public Class C_Frm_Ep_Bime
     ''' Doubles each single quote so the value stays inside a quoted SQL literal. For example, a'b
     ''' becomes a''b.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
     Private Sub dg_select()
         Select Case TabControl2.SelectedTab.Name

@@ -487,9 +487,5 @@ Partial Public Class F_Frm_Ev_Ahkam
     ''' Doubles single quotes so the value can sit inside a quoted SQL literal. Nothing is returned
     ''' unchanged.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return value
-        Return value.Replace("'", "''")
-    End Function
 
 End Class

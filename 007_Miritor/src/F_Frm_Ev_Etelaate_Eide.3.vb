@@ -318,7 +318,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             t0.Enabled = True
             Akharin.Enabled = True
             Badi.Enabled = True
-            Bravara.Enabled = True
+            Gabli.Enabled = True
             Avalin.Enabled = True
             ToolStripButton3.Enabled = False
             newToolStripButton.Enabled = True
@@ -329,7 +329,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             t0.Enabled = False
             Akharin.Enabled = False
             Badi.Enabled = False
-            Bravara.Enabled = False
+            Gabli.Enabled = False
             Avalin.Enabled = False
             ToolStripButton3.Enabled = True
             newToolStripButton.Enabled = False

@@ -36,7 +36,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         End If
     End Sub
 
-    Private Sub Gabli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bravara.Click
+    Private Sub Gabli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gabli.Click
         If Val(t0.Text) = 0 Then Exit Sub
         Dim rs As New DataTable
         ' Descending order makes the first row the nearest lower Id.

@@ -44,8 +44,5 @@ Partial Public Class Form_salmali
     ''' Doubles each single quote so the value stays inside one SQL string literal, e.g. O'Hara
     ''' becomes O''Hara.
     ''' </summary>
-    Private Function sqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
 End Class

@@ -1,7 +1,6 @@
 Partial Public Class Form_tarif_hasab
     Inherits System.Windows.Forms.Form
 
-    Public dtُُSal As DataTable
 
     Friend WithEvents TextboxX_fensaro1 As fensaro.TextboxX_fensaroAll
 

@@ -145,10 +145,6 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
   ''' Doubles single quotes so the value can sit inside a quoted SQL literal, e.g. a'b becomes a''b;
   ''' Nothing becomes an empty string.
   ''' </summary>
-  Private Shared Function SqlText(ByVal value As String) As String
-    If value Is Nothing Then Return ""
-    Return value.Replace("'", "''")
-  End Function
   Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
     ' noe is set before the modal dialog opens, and the splash screen is disposed once it closes.
     SplashScreen1.noe = 1
