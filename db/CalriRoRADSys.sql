@@ -1,0 +1,242 @@
+-- CalriRoRADSys: SelbeTo's system database (003 frm_vorod: set_data.con_Sys): users, companies
+-- and the country/province/district/village lists the consolidated reports filter by.
+
+CREATE TABLE [dbo].[astan] (
+    [code_a] char(10) NULL,
+    [name_a] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[bakhsh] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [name_b] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[bakhshshow] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dahastan] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [name_da] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dahastanshow] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dehyari] (
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [adress] nvarchar(500) NULL,
+    [arm] image NULL,
+    [codeing_p] bit NULL,
+    [Sabt] bit NULL,
+    [ShowArm] nvarchar(50) NULL,
+    [Daraje] nvarchar(50) NULL,
+    [Groh] nvarchar(50) NULL,
+    [Jamiyat] numeric(18, 0) NULL DEFAULT ((0)),
+    [Kanevar] nvarchar(50) NULL,
+    [Bostan] nvarchar(50) NULL,
+    [AtashNeshani] nvarchar(50) NULL,
+    [GameZobale] nvarchar(50) NULL,
+    [HamleZpbale] nvarchar(50) NULL,
+    [GolzarShohada] nvarchar(50) NULL,
+    [Aramestan] nvarchar(50) NULL,
+    [Gasalkhane] nvarchar(50) NULL,
+    [email] nvarchar(50) NULL,
+    [NameLatin] nvarchar(max) NULL,
+    [ShenaseMaliyati] nvarchar(max) NULL,
+    [KilidKhososi] nvarchar(max) NULL,
+    [sh_egtasadi] nvarchar(20) NULL,
+    [KilidOmomi] nvarchar(max) NULL,
+    [SabtOs] nvarchar(50) NULL,
+    [SabtSh] int NULL DEFAULT ((0)),
+    [SabtBa] nvarchar(50) NULL,
+    [SabtDa] nvarchar(50) NULL,
+    [SabtDy] nvarchar(50) NULL,
+    [E1] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[dehyarientekab] (
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [id] int NULL,
+    [Sath] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dehyarientekabMaxSath] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Ostan] (
+    [name_a] nvarchar(200) NULL,
+    [code_a] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sal_mali] (
+    [code] numeric(18, 0) NULL,
+    [name] nvarchar(200) NULL,
+    [shoro] nvarchar(10) NULL,
+    [payan] nvarchar(10) NULL,
+    [name_sal_gabl] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [TabileArgamBeMelion] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[shahrastan] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [name_sh] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shahrastanShow] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shercat] (
+    [id] int NULL,
+    [name] nvarchar(200) NULL,
+    [noe_farei] nvarchar(50) NULL,
+    [noe_shakhs] nvarchar(50) NULL,
+    [sh_sabt] nvarchar(50) NULL,
+    [sh_mali] nvarchar(50) NULL,
+    [sh_egtasadi] nvarchar(20) NULL,
+    [sharh_faliat] nvarchar(500) NULL,
+    [database_name] nvarchar(200) NULL,
+    [arm] image NULL,
+    [flag] bit NULL,
+    [Sabt] bit NULL,
+    [pishfarz] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NomayeshMandeDarphish] int NULL DEFAULT ((0)),
+    [system_mali_shahrdari] varbinary(max) NULL,
+    [SabtAvamaeHogog] int NULL DEFAULT ((0)),
+    [TedadKol] nvarchar(50) NULL,
+    [TedadMoein] nvarchar(50) NULL,
+    [TedadT1] nvarchar(50) NULL,
+    [TedadT2] nvarchar(50) NULL,
+    [TedadV2] nvarchar(50) NULL,
+    [paysaljari] int NULL DEFAULT ((0)),
+    [chappayankarvakarayijoda] int NULL DEFAULT ((0)),
+    [SabtHogogBadonSanadMAhGAbl] int NULL DEFAULT ((0)),
+    [adammohasebebimemaliyatmoavage] int NULL DEFAULT ((0)),
+    [RondkardanHogog] nvarchar(50) NULL,
+    [AdamersalSamaneDeh] int NULL DEFAULT ((0)),
+    [DeleteSanadSazman] int NULL DEFAULT ((0)),
+    [DastrasiKarbaranJadid] int NULL DEFAULT ((0)),
+    [Ersal] varbinary(max) NULL,
+    [RozeErsal] varbinary(max) NULL,
+    [sa] int NULL DEFAULT ((0)),
+    [CodingYekta] int NULL DEFAULT ((0)),
+    [TIdk] varbinary(max) NULL,
+    [DataKh] nvarchar(50) NULL,
+    [Sys] nvarchar(50) NULL,
+    [ErsalSanad] int NULL DEFAULT ((0)),
+    [Bakup] int NULL DEFAULT ((0)),
+    [date_system] nvarchar(10) NULL,
+    [system_daryaft] varbinary(max) NULL,
+    [PatchBakUp] nvarchar(50) NULL,
+    [BakupNoe] int NULL DEFAULT ((0)),
+    [BakupNoeF] int NULL DEFAULT ((0)),
+    [Exite] int NULL DEFAULT ((0)),
+    [system_dabirkhane] varbinary(max) NULL,
+    [system_payrol] varbinary(max) NULL,
+    [system_daramad] varbinary(max) NULL,
+    [system_InfoDeh] varbinary(max) NULL,
+    [SystemB] varbinary(max) NULL,
+    [SystemAV] varbinary(max) NULL,
+    [SystemPay] varbinary(max) NULL,
+    [SystemGT] varbinary(max) NULL,
+    [CountK] varbinary(max) NULL,
+    [systemkh] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[User_set] (
+    [shercat] nvarchar(50) NULL,
+    [poshtiban] nvarchar(50) NULL,
+    [bazyabi] nvarchar(50) NULL,
+    [goflshabakae] nvarchar(50) NULL,
+    [karbaran] nvarchar(50) NULL,
+    [tagirramz] nvarchar(50) NULL,
+    [malishardari] nvarchar(50) NULL,
+    [hogog_dastmozd] nvarchar(50) NULL,
+    [dabirkhane] nvarchar(50) NULL,
+    [code] numeric(18, 0) NULL,
+    [modiriathasabdaridahyari] int NULL,
+    [anbar] nvarchar(50) NULL,
+    [systemkh] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[User_Sys] (
+    [code] numeric(18, 0) NOT NULL,
+    [name] nvarchar(200) NULL,
+    [ramze] nvarchar(50) NULL,
+    [Gfaal] bit NULL,
+    [Bakup] int NULL DEFAULT ((0)),
+    [FontChek] nvarchar(50) NULL,
+    CONSTRAINT [PK_User] PRIMARY KEY ([code])
+)
+GO
+
+CREATE TABLE [dbo].[UserD] (
+    [code_a] char(10) NULL,
+    [id] int NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Sath] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[vorod_tajmi] (
+    [code] numeric(18, 0) NULL
+)
+GO
+

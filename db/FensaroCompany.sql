@@ -1,0 +1,6947 @@
+-- FensaroCompany: the company (village council) database. Fensaro, calriro, Miritor and Bravara
+-- reach it through Fensaro.set_data.con; its name is Fensaro_Sys.dbo.shercat.database_name.
+-- Fensaro's company creation (Frm_EP_Company1) attaches the template data\DataEmpty\FENSARO_Data.mdf
+-- as [FENSAROAllEmpaty] and renames it to the new company's name: this script is that template.
+-- Base schema as the code expects it before its own upgrade (Frm_vorod.SetDatabase, Bravara's
+-- ClassCreatData, calriro's and Miritor's ALTERs) runs on top: tables, columns, views, functions and
+-- procedures the code creates or adds itself are left to the code.
+
+CREATE TABLE [dbo].[AddressAll] (
+    [name] nvarchar(200) NULL,
+    [nam] nvarchar(50) NULL,
+    [Noe_sh] int NULL,
+    [Noe_f] nvarchar(50) NULL,
+    [ShEgtesadi] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [ShMeli] nvarchar(50) NULL,
+    [IdOs] int NULL,
+    [IdSh] int NULL,
+    [id] int NULL,
+    [CodePosti] nvarchar(50) NULL,
+    [v1] int NULL,
+    [t1] numeric(18, 0) NULL,
+    [m] int NULL,
+    [g] int NULL,
+    [k] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [t2] int NULL,
+    [salmali] int NULL,
+    [v2] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[AddressAllShow] (
+    [ShMeli] nvarchar(50) NULL,
+    [name_shahr] nvarchar(200) NULL,
+    [Address] nvarchar(500) NULL,
+    [CodePosti] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [Mobile] nvarchar(50) NULL,
+    [email] nvarchar(50) NULL,
+    [v1] nvarchar(50) NULL,
+    [v2] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[amzakonadegan] (
+    [code] numeric(18, 0) NULL,
+    [amzakonade] nvarchar(20) NULL,
+    [semat] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [date_as] nvarchar(10) NULL,
+    [date_ta] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [AsKarbar] nvarchar(50) NULL,
+    [AsEmza] nvarchar(50) NULL,
+    [amza] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[arzesh_seting] (
+    [malyat] nvarchar(50) NULL,
+    [Avarez] smallint NULL,
+    [date_as] nvarchar(10) NULL,
+    [date_ta] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code] numeric(18, 0) NULL,
+    [Arzesh] bit NULL,
+    [Takhfif] numeric(15, 2) NULL
+)
+GO
+
+CREATE TABLE [dbo].[astan] (
+    [code_a] char(10) NULL,
+    [name_a] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[bakhsh] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [name_b] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[bank] (
+    [name_b] nvarchar(200) NULL,
+    [code_b] char(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_ba] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [name] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[boje] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [mab_m] int NULL,
+    [mab_af] int NULL,
+    [mab_ka] int NULL,
+    [code_h] char(20) NULL,
+    [fahal] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sabt_b] int NULL DEFAULT ((0)),
+    [sabt_m] bit NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[boje_a] (
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[boje_jam] (
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL,
+    [mab_boje_p] numeric(18, 0) NULL,
+    [mab_boje_m] numeric(18, 0) NULL,
+    [mab_boje_motamem_p] numeric(18, 0) NULL,
+    [mab_boje_motamem] numeric(18, 0) NULL,
+    [SabtOs] nvarchar(50) NULL,
+    [SabtSh] int NULL,
+    [SabtBa] nvarchar(50) NULL,
+    [SabtDa] nvarchar(50) NULL,
+    [SabtDy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[boje_kol] (
+    [sum_mande] numeric(18, 0) NULL,
+    [code_t2] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [salmali] int NULL,
+    [code_h] char(20) NULL,
+    [fahal] int NULL,
+    [mab_m] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Budget_Omrani_Amaliat] (
+    [salmali] int NULL,
+    [code_sh] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sha] int NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Budget_Omrani_Vahed] (
+    [salmali] int NULL,
+    [code_sh] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sha] int NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [mab_pishnadi_e] numeric(18, 0) NULL,
+    [mab_mosavab_e] numeric(18, 0) NULL,
+    [mab_motamem_p_e] numeric(18, 0) NULL,
+    [mab_motamem_e] numeric(18, 0) NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_rostaye] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [mab_pishnadi_r] numeric(18, 0) NULL,
+    [mab_mosavab_r] numeric(18, 0) NULL,
+    [mab_motamem_p_r] numeric(18, 0) NULL,
+    [mab_motamem_r] numeric(18, 0) NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_date] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [date_pishnahadi] nvarchar(10) NULL,
+    [date_mosavab] nvarchar(10) NULL,
+    [date_motamem] nvarchar(10) NULL,
+    [date_motamem_p] nvarchar(10) NULL,
+    [sabt_daramad_pishnahadi] int NULL DEFAULT ((0)),
+    [sabt_hazinejari_pishnahadi] int NULL DEFAULT ((0)),
+    [sabt_daramad_mosavab] int NULL DEFAULT ((0)),
+    [sabt_hazinejari_mosavab] int NULL DEFAULT ((0)),
+    [sabt_daramad_motamem] int NULL DEFAULT ((0)),
+    [sabt_hazinejari_motamem] int NULL DEFAULT ((0)),
+    [sabt_daramad_motamem_p] int NULL DEFAULT ((0)),
+    [sabt_hazinejari_motamem_p] int NULL DEFAULT ((0)),
+    [flag_daramad] int NULL DEFAULT ((0)),
+    [flag_hazinejari] int NULL DEFAULT ((0)),
+    [sabt_pishnahadi] int NULL DEFAULT ((0)),
+    [sabt_mosavab] int NULL DEFAULT ((0)),
+    [sabt_motamem] int NULL DEFAULT ((0)),
+    [sabt_motamem_p] int NULL DEFAULT ((0)),
+    [flag_sabt] int NULL DEFAULT ((0)),
+    [flag_daramad_mosavab] int NULL DEFAULT ((0)),
+    [flag_hazinejari_mosavab] int NULL DEFAULT ((0)),
+    [flag_sabt_mosavab] int NULL DEFAULT ((0)),
+    [flag_daramad_p_motamem] int NULL DEFAULT ((0)),
+    [flag_hazinejari_p_motamem] int NULL DEFAULT ((0)),
+    [flag_sabt_p_motamem] int NULL DEFAULT ((0)),
+    [flag_daramad_motamem] int NULL DEFAULT ((0)),
+    [flag_hazinejari_motamem] int NULL DEFAULT ((0)),
+    [flag_sabt_motamem] int NULL DEFAULT ((0)),
+    [LoadeAvalD] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[budje_masaref] (
+    [sharh] nvarchar(500) NULL,
+    [MabP] numeric(18, 0) NULL DEFAULT ((0)),
+    [MabMs] numeric(18, 0) NULL DEFAULT ((0)),
+    [MabMtP] numeric(18, 0) NULL DEFAULT ((0)),
+    [MabMt] numeric(18, 0) NULL DEFAULT ((0)),
+    [id] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [darsadp] numeric(18, 0) NULL DEFAULT ((0)),
+    [darsadmd] numeric(18, 0) NULL DEFAULT ((0)),
+    [darsadmtp] numeric(18, 0) NULL DEFAULT ((0)),
+    [darsadmt] numeric(18, 0) NULL DEFAULT ((0)),
+    [MabPM] numeric(18, 0) NULL DEFAULT ((0)),
+    [MabMsM] nvarchar(50) NULL,
+    [MabMtPM] nvarchar(50) NULL,
+    [MabMtM] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_daramad] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [mab_p_v_g_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_b_m_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_sa_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_noh_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_boje_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari] float NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mab_boje_m] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari_m] float NULL DEFAULT ((0)),
+    [mab_boje_motamem] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem] float NULL DEFAULT ((0)),
+    [mab_boje_motamem_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem_p] float NULL DEFAULT ((0)),
+    [DateSabt] nvarchar(10) NULL,
+    [MR5] float NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_daramad_sh] (
+    [sahm_jari] float NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [tadad_g_salmagabl] numeric(10, 0) NULL,
+    [mab_g_salmagabl] numeric(18, 0) NULL,
+    [tadad_mosavab_salgab] numeric(10, 0) NULL,
+    [mab_mosavab_salgabl] float NULL,
+    [tadad_pishnadi] numeric(10, 0) NULL,
+    [mab_pishnadi] numeric(18, 0) NULL,
+    [tadad_mosavab] numeric(10, 0) NULL,
+    [mab_mosavab] numeric(18, 0) NULL,
+    [tadad_motamem] numeric(10, 0) NULL,
+    [mab_motamem] numeric(18, 0) NULL,
+    [tadad_motamem_p] numeric(10, 0) NULL,
+    [mab_motamem_p] numeric(18, 0) NULL,
+    [DateSabt] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazinejariE] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [tadad_g_salmagabl] numeric(10, 0) NULL,
+    [mab_g_salmagabl] numeric(18, 0) NULL,
+    [tadad_mosavab_salgab] numeric(10, 0) NULL,
+    [mab_mosavab_salgabl] float NULL,
+    [tadad_pishnadi] numeric(10, 0) NULL,
+    [mab_pishnadi] numeric(18, 0) NULL,
+    [tadad_mosavab] numeric(10, 0) NULL,
+    [mab_mosavab] numeric(18, 0) NULL,
+    [tadad_motamem] numeric(10, 0) NULL,
+    [mab_motamem] numeric(18, 0) NULL,
+    [tadad_motamem_p] numeric(10, 0) NULL,
+    [mab_motamem_p] numeric(18, 0) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [code_gv] smallint NULL,
+    [code_zv] smallint NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [pi_salshoro] numeric(18, 0) NULL DEFAULT ((0)),
+    [pi_salpayan] numeric(18, 0) NULL DEFAULT ((0)),
+    [pi_modateejra] numeric(18, 0) NULL DEFAULT ((0)),
+    [pi_olaviat] numeric(18, 0) NULL DEFAULT ((0)),
+    [pi_address] nvarchar(500) NULL,
+    [pi_karfarma] nvarchar(50) NULL,
+    [pi_paymani] bit NULL DEFAULT ((0)),
+    [pi_amani] bit NULL DEFAULT ((0)),
+    [pi_garardadi] bit NULL DEFAULT ((0)),
+    [pi_sayer] bit NULL DEFAULT ((0)),
+    [pi_moamalati] bit NULL DEFAULT ((0)),
+    [pi_tamalok] bit NULL DEFAULT ((0)),
+    [pi_ejrayi] bit NULL DEFAULT ((0)),
+    [pi_jadid] bit NULL DEFAULT ((0)),
+    [pi_nimasakhte] bit NULL DEFAULT ((0)),
+    [pi_mostamer] bit NULL DEFAULT ((0)),
+    [ms_salshoro] numeric(18, 0) NULL DEFAULT ((0)),
+    [ms_salpayan] numeric(18, 0) NULL DEFAULT ((0)),
+    [ms_modateejra] numeric(18, 0) NULL DEFAULT ((0)),
+    [ms_olaviat] numeric(18, 0) NULL DEFAULT ((0)),
+    [ms_address] nvarchar(500) NULL,
+    [ms_karfarma] nvarchar(50) NULL,
+    [ms_paymani] bit NULL DEFAULT ((0)),
+    [ms_amani] bit NULL DEFAULT ((0)),
+    [ms_garardadi] bit NULL DEFAULT ((0)),
+    [ms_sayer] bit NULL DEFAULT ((0)),
+    [ms_moamalati] bit NULL DEFAULT ((0)),
+    [ms_tamalok] bit NULL DEFAULT ((0)),
+    [ms_ejrayi] bit NULL DEFAULT ((0)),
+    [ms_jadid] bit NULL DEFAULT ((0)),
+    [ms_nimasakhte] bit NULL DEFAULT ((0)),
+    [ms_mostamer] bit NULL DEFAULT ((0)),
+    [mt_salshoro] numeric(18, 0) NULL DEFAULT ((0)),
+    [mt_salpayan] numeric(18, 0) NULL DEFAULT ((0)),
+    [mt_modateejra] numeric(18, 0) NULL DEFAULT ((0)),
+    [mt_olaviat] numeric(18, 0) NULL DEFAULT ((0)),
+    [mt_address] nvarchar(500) NULL,
+    [mt_karfarma] nvarchar(50) NULL,
+    [mt_paymani] bit NULL DEFAULT ((0)),
+    [mt_amani] bit NULL DEFAULT ((0)),
+    [mt_garardadi] bit NULL DEFAULT ((0)),
+    [mt_sayer] bit NULL DEFAULT ((0)),
+    [mt_moamalati] bit NULL DEFAULT ((0)),
+    [mt_tamalok] bit NULL DEFAULT ((0)),
+    [mt_ejrayi] bit NULL DEFAULT ((0)),
+    [mt_jadid] bit NULL DEFAULT ((0)),
+    [mt_nimasakhte] bit NULL DEFAULT ((0)),
+    [mt_mostamer] bit NULL DEFAULT ((0)),
+    [p_mt_salshoro] numeric(18, 0) NULL DEFAULT ((0)),
+    [p_mt_salpayan] numeric(18, 0) NULL DEFAULT ((0)),
+    [p_mt_modateejra] numeric(18, 0) NULL DEFAULT ((0)),
+    [p_mt_olaviat] numeric(18, 0) NULL DEFAULT ((0)),
+    [p_mt_address] nvarchar(500) NULL,
+    [p_mt_karfarma] nvarchar(50) NULL,
+    [p_mt_paymani] bit NULL DEFAULT ((0)),
+    [p_mt_amani] bit NULL DEFAULT ((0)),
+    [p_mt_garardadi] bit NULL DEFAULT ((0)),
+    [p_mt_sayer] bit NULL DEFAULT ((0)),
+    [p_mt_moamalati] bit NULL DEFAULT ((0)),
+    [p_mt_tamalok] bit NULL DEFAULT ((0)),
+    [p_mt_ejrayi] bit NULL DEFAULT ((0)),
+    [p_mt_jadid] bit NULL DEFAULT ((0)),
+    [p_mt_nimasakhte] bit NULL DEFAULT ((0)),
+    [p_mt_mostamer] bit NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [pi_sabt] bit NULL DEFAULT ((0)),
+    [ms_sabt] bit NULL DEFAULT ((0)),
+    [mt_sabt] bit NULL DEFAULT ((0)),
+    [p_mt_sabt] bit NULL DEFAULT ((0)),
+    [flag_mosavab] bit NULL DEFAULT ((0)),
+    [flag_p_motamem] bit NULL DEFAULT ((0)),
+    [flag_motamem] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_amaliatproge] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [pi_amaliat] int NULL DEFAULT ((0)),
+    [pi_vahed] nvarchar(50) NULL,
+    [pi_magdar] nvarchar(50) NULL,
+    [pi_hazinevahed] nvarchar(50) NULL,
+    [pi_dalayel] nvarchar(50) NULL,
+    [ms_amaliat] int NULL DEFAULT ((0)),
+    [ms_vahed] int NULL DEFAULT ((0)),
+    [ms_magdar] int NULL DEFAULT ((0)),
+    [ms_hazinevahed] int NULL DEFAULT ((0)),
+    [ms_dalayel] nvarchar(50) NULL,
+    [mt_amaliat] int NULL,
+    [mt_vahed] int NULL,
+    [mt_magdar] int NULL,
+    [mt_hazinevahed] int NULL,
+    [mt_dalayel] nvarchar(50) NULL,
+    [p_mt_amaliat] int NULL DEFAULT ((0)),
+    [p_mt_vahed] int NULL DEFAULT ((0)),
+    [p_mt_magdar] int NULL DEFAULT ((0)),
+    [p_mt_hazinevahed] int NULL DEFAULT ((0)),
+    [p_mt_dalayel] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_amaliatproge_show] (
+    [pi_name_amaliat] nvarchar(200) NULL,
+    [pi_name_vahed] nvarchar(200) NULL,
+    [ms_name_amaliat] nvarchar(200) NULL,
+    [ms_name_vahed] nvarchar(200) NULL,
+    [mt_name_amaliat] nvarchar(200) NULL,
+    [mt_name_vahed] nvarchar(200) NULL,
+    [pi_amaliat] nvarchar(50) NULL,
+    [pi_vahed] nvarchar(50) NULL,
+    [pi_magdar] numeric(18, 0) NULL,
+    [pi_hazinevahed] numeric(18, 0) NULL,
+    [pi_dalayel] nvarchar(50) NULL,
+    [ms_amaliat] nvarchar(50) NULL,
+    [ms_vahed] nvarchar(50) NULL,
+    [ms_magdar] numeric(18, 0) NULL,
+    [ms_hazinevahed] numeric(18, 0) NULL,
+    [ms_dalayel] nvarchar(50) NULL,
+    [mt_amaliat] nvarchar(50) NULL,
+    [mt_vahed] nvarchar(50) NULL,
+    [mt_magdar] numeric(18, 0) NULL,
+    [mt_hazinevahed] numeric(18, 0) NULL,
+    [mt_dalayel] nvarchar(50) NULL,
+    [p_mt_amaliat] nvarchar(50) NULL,
+    [p_mt_vahed] nvarchar(50) NULL,
+    [p_mt_magdar] numeric(18, 0) NULL,
+    [p_mt_hazinevahed] numeric(18, 0) NULL,
+    [p_mt_dalayel] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_manabetamin] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [pi_manbae_tamin] nvarchar(50) NULL,
+    [pi_etabar_pishnahadi] numeric(18, 0) NULL DEFAULT ((0)),
+    [ms_manbae_tamin] nvarchar(50) NULL,
+    [ms_etabar_pishnahadi] numeric(18, 0) NULL DEFAULT ((0)),
+    [mt_manbae_tamin] nvarchar(50) NULL,
+    [mt_etabar_pishnahadi] numeric(18, 0) NULL,
+    [p_mt_manbae_tamin] nvarchar(50) NULL,
+    [p_mt_etabar_pishnahadi] numeric(18, 0) NULL DEFAULT ((0)),
+    [amalkardSalhagabl] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[chap_sanad] (
+    [code_s] int NULL,
+    [salmali] int NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_avaldore_show] (
+    [code_g_daramad_r] nvarchar(50) NULL,
+    [code_k_daramad_r] nvarchar(50) NULL,
+    [code_m_daramad_r] nvarchar(50) NULL,
+    [code_t_daramad_r] nvarchar(50) NULL,
+    [code_t2_daramad_r] nvarchar(50) NULL,
+    [code_h_daramad_r] nvarchar(50) NULL,
+    [name_h_daramad_r] nvarchar(200) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[code_hasab] (
+    [code_h] char(20) NULL,
+    [code_g] int NULL,
+    [salmali] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [name_m] nvarchar(50) NULL,
+    [Bank_name] nvarchar(50) NULL,
+    [RCode] float NULL,
+    [noe_vabaste] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[code_hasabvabaste] (
+    [code_groh] int NULL,
+    [code_m] int NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [name_h] nvarchar(200) NULL,
+    [name_groh] nvarchar(200) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [gofl] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Coding] (
+    [CodeA] nvarchar(50) NULL,
+    [CodeSh] nvarchar(50) NULL,
+    [CodeB] nvarchar(50) NULL,
+    [CodeDa] nvarchar(50) NULL,
+    [CodeDy] int NULL,
+    [salmali] int NULL,
+    [codeg] numeric(18, 0) NULL,
+    [codek] numeric(18, 0) NULL,
+    [CodeM] nvarchar(50) NULL,
+    [codet1] int NULL,
+    [codet2] int NULL,
+    [CodeH] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [Sath] nvarchar(50) NULL,
+    [Sabt] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_bigani] (
+    [name] nvarchar(200) NULL,
+    [code_karbar] numeric(18, 0) NULL,
+    [id] int NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_bigani_name_varde] (
+    [id_bigani] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_name] nvarchar(200) NULL,
+    [code_karbar] numeric(18, 0) NULL,
+    [date_b] nvarchar(10) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [sh_sabt] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_chart] (
+    [id] int NULL,
+    [onvan] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [ParentId] int NULL,
+    [Sath] nvarchar(50) NULL,
+    [shomare] int NULL,
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[d_erja_name] (
+    [code_erja] nvarchar(50) NULL,
+    [mohlat_agdam] nvarchar(50) NULL,
+    [sharh_arja] nvarchar(500) NULL,
+    [date_erja] nvarchar(10) NULL,
+    [time_erja] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [code_karbar] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_erja_name_ashkhas] (
+    [code_karbar] numeric(18, 0) NULL,
+    [code_shakhs] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_girandagan_namevarde] (
+    [code_girande] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_kartable_namevarde] (
+    [code_erjakonande] nvarchar(50) NULL,
+    [code_dayaftkonande] nvarchar(50) NULL,
+    [sh_sabt] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id] int NULL,
+    [noe] smallint NULL,
+    [tayid] nvarchar(50) NULL,
+    [moshahede] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [noe_erja] nvarchar(50) NULL,
+    [date_agdam] nvarchar(10) NULL,
+    [zaman_agdam] nvarchar(50) NULL,
+    [sharh_agdam] nvarchar(500) NULL,
+    [shomare_pasokh] nvarchar(50) NULL,
+    [Emza] int NULL,
+    [code_erja] nvarchar(50) NULL,
+    [NoeName] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_namesadre] (
+    [date_sabt] nvarchar(10) NULL,
+    [sh_name] nvarchar(200) NULL,
+    [date_name] nvarchar(200) NULL,
+    [mozo] nvarchar(300) NULL,
+    [tabagebandi] nvarchar(50) NULL,
+    [time_sabt] nvarchar(50) NULL,
+    [bargasht] nvarchar(50) NULL,
+    [date_bargasht] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [nahvedaryaft] nvarchar(50) NULL,
+    [arjaeyat] nvarchar(50) NULL,
+    [vaziyat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_karbar] numeric(18, 0) NULL,
+    [flag] bit NULL,
+    [noe] smallint NULL,
+    [code_dore] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [sh_sabt] nvarchar(50) NULL,
+    [tayidkonande] nvarchar(50) NULL,
+    [amzakonande] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_namesadre_d] (
+    [code_karbar] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_namevarde] (
+    [date_sabt] nvarchar(10) NULL,
+    [sh_name] nvarchar(200) NULL,
+    [date_name] nvarchar(200) NULL,
+    [mozo] nvarchar(300) NULL,
+    [tabagebandi] nvarchar(50) NULL,
+    [time_sabt] nvarchar(50) NULL,
+    [frstande] nvarchar(50) NULL,
+    [bargasht] nvarchar(50) NULL,
+    [date_bargasht] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [nahvedaryaft] nvarchar(50) NULL,
+    [arjaeyat] nvarchar(50) NULL,
+    [vaziyat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_karbar] numeric(18, 0) NULL,
+    [flag] bit NULL,
+    [nahveya_bargasht] nvarchar(50) NULL,
+    [mozoe_ersal] nvarchar(50) NULL,
+    [noe] smallint NULL,
+    [NaemwDakhali] int NULL,
+    [Noefrstande] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [sh_sabt] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_namevarde_d] (
+    [code_karbar] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_olgo_name] (
+    [code_kabar] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_shakhs_daronsazmani_show] (
+    [name_k] nvarchar(100) NULL,
+    [onvan] nvarchar(50) NULL,
+    [code_sh] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_shakhse_daron_boron_sazmani] (
+    [name_k] nvarchar(100) NULL,
+    [noe_indax] nvarchar(50) NULL,
+    [code_sh] char(10) NULL,
+    [noe] smallint NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_tanzimat] (
+    [name_daryafty_sayer] int NULL,
+    [name_ersaliy_sayer] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_vorod_show] (
+    [code_p] nvarchar(20) NULL,
+    [name_p] nvarchar(250) NULL,
+    [name] nvarchar(200) NULL,
+    [code] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftar_asnad_daryaftani_show_max_bank] (
+    [sh_chek] nvarchar(50) NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [vaziat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [r] int NULL,
+    [name_h_bank] nvarchar(200) NULL,
+    [name_vabste_hesabentazami] nvarchar(200) NULL,
+    [date_daryaft] nvarchar(10) NULL,
+    [name_bank_shobe] nvarchar(200) NULL,
+    [date_chek_asli] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftar_atabarat] (
+    [code_s] smallint NULL,
+    [r] smallint NULL,
+    [sabt_m] bit NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dahastan] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [name_da] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daramad1] (
+    [Sanad] nchar(10) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_d] int NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_hd] char(20) NULL,
+    [falag] char(1) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daramad2] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [shomare_parvand] nvarchar(50) NULL,
+    [code_bank_shobe] nvarchar(50) NULL,
+    [code_g_h_a] nvarchar(50) NULL,
+    [code_k_h_a] nvarchar(50) NULL,
+    [code_m_h_a] nvarchar(50) NULL,
+    [code_t_h_a] nvarchar(50) NULL,
+    [code_t2_h_a] nvarchar(50) NULL,
+    [code_gv_h_a] nvarchar(50) NULL,
+    [code_zv_h_a] nvarchar(50) NULL,
+    [code_g_t_a] nvarchar(50) NULL,
+    [code_k_t_a] nvarchar(50) NULL,
+    [code_m_t_a] nvarchar(50) NULL,
+    [code_t_t_a] nvarchar(50) NULL,
+    [code_t2_t_a] nvarchar(50) NULL,
+    [code_gv_t_a] nvarchar(50) NULL,
+    [code_zv_t_a] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [id] int IDENTITY(1,1) NOT NULL,
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[daramad2tarikhtagir] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_d] int NULL,
+    [r_d] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daramad_daramad] (
+    [id] int NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] int NULL,
+    [code_t2_daramad] int NULL,
+    [salmali] int NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daramad_show] (
+    [code_d] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft1] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [Date] char(10) NULL,
+    [code_pay_k] nvarchar(50) NULL,
+    [code_pay_m] nvarchar(50) NULL,
+    [code_daryaft_k] nvarchar(50) NULL,
+    [code_daryaft_m] nvarchar(50) NULL,
+    [vaghe_nagde] int NULL,
+    [chek] bit NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_f_f] int NULL,
+    [code_f_b_kh] int NULL,
+    [falag] char(1) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL DEFAULT ((0)),
+    [code_zv_daramad] int NULL DEFAULT ((0)),
+    [Sanad] nchar(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [nagde] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [mablag_nagd] numeric(18, 0) NULL DEFAULT ((0)),
+    [sh_phish] nvarchar(50) NULL,
+    [shomare_parvand1] nvarchar(50) NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [shomarePlak] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [kolbadahi] nvarchar(50) NULL,
+    [tasgit] nvarchar(50) NULL,
+    [sh_phish1] nvarchar(50) NULL,
+    [date_fish1] nvarchar(10) NULL,
+    [sh_phish2] nvarchar(50) NULL,
+    [date_fish2] nvarchar(10) NULL,
+    [sh_phish3] nvarchar(50) NULL,
+    [date_fish3] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL,
+    [code_hd] char(20) NULL,
+    [name_pay] nvarchar(200) NULL,
+    [name_daryaft] nvarchar(200) NULL,
+    [sum] nvarchar(50) NULL,
+    [code_pay] nvarchar(50) NULL,
+    [code_dar] nvarchar(50) NULL,
+    [sh_fish] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft1_show] (
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sanad] nchar(10) NULL,
+    [falag] char(1) NULL,
+    [nagde] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_h_daryaftkonande] nvarchar(50) NULL,
+    [name_daryaftkonande] nvarchar(200) NULL,
+    [code_h_zv_daryaftkonande] nvarchar(50) NULL,
+    [name_zv_daryaftkonande] nvarchar(200) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_h_daramad] nvarchar(50) NULL,
+    [name_daramad] nvarchar(200) NULL,
+    [code_h_zv_daramad] nvarchar(50) NULL,
+    [name_zv_daramad] nvarchar(200) NULL,
+    [mablag_nagd] nvarchar(50) NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [shomare_parvand1] nvarchar(50) NULL,
+    [shomarePlak] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [kolbadahi] nvarchar(50) NULL,
+    [tasgit] nvarchar(50) NULL,
+    [sh_phish1] nvarchar(50) NULL,
+    [date_fish1] nvarchar(10) NULL,
+    [sh_phish2] nvarchar(50) NULL,
+    [date_fish2] nvarchar(10) NULL,
+    [sh_phish3] nvarchar(50) NULL,
+    [date_fish3] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL,
+    [code_d] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft1kh] (
+    [noe] smallint NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sanad] nchar(10) NULL,
+    [falag] char(1) NULL,
+    [nagde] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [mablag_nagd] nvarchar(50) NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [shomare_parvand1] nvarchar(50) NULL,
+    [shomarePlak] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [kolbadahi] nvarchar(50) NULL,
+    [tasgit] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft2] (
+    [noe_chekA] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [shomare_parvand] nvarchar(50) NULL,
+    [code_bank_shobe] int NULL DEFAULT ((0)),
+    [code_g_h_a] int NULL DEFAULT ((0)),
+    [code_k_h_a] nvarchar(50) NULL,
+    [code_m_h_a] nvarchar(50) NULL,
+    [code_t_h_a] nvarchar(50) NULL,
+    [code_t2_h_a] nvarchar(50) NULL,
+    [code_gv_h_a] int NULL DEFAULT ((0)),
+    [code_zv_h_a] nvarchar(50) NULL,
+    [code_g_t_a] int NULL DEFAULT ((0)),
+    [code_k_t_a] nvarchar(50) NULL,
+    [code_m_t_a] nvarchar(50) NULL,
+    [code_t_t_a] nvarchar(50) NULL,
+    [code_t2_t_a] nvarchar(50) NULL,
+    [code_gv_t_a] int NULL DEFAULT ((0)),
+    [code_zv_t_a] nvarchar(50) NULL,
+    [code_g_bank] int NULL DEFAULT ((0)),
+    [code_k_bank] nvarchar(50) NULL,
+    [code_m_bank] nvarchar(50) NULL,
+    [code_t_bank] nvarchar(50) NULL,
+    [code_t2_bank] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [noe_chek] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
+    [salmali_aval] nvarchar(50) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
+    [date_daryaft] nvarchar(10) NULL,
+    [saheb_chek] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
+    [SharhChek] nvarchar(500) NULL,
+    [IdDa] int NULL DEFAULT ((0)),
+    [IdVo] int NULL DEFAULT ((0)),
+    [IdNagde] int NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [IdKh] int NULL DEFAULT ((0)),
+    [IdNe] int NULL DEFAULT ((0)),
+    [mab_chek] numeric(18, 0) NULL DEFAULT ((0)),
+    [name_bank] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft2tarikhtagir] (
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r_d] nvarchar(50) NULL,
+    [r] int NULL,
+    [datetagir] nvarchar(10) NULL,
+    [datetavafogi] nvarchar(10) NULL,
+    [tozihat] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft2tarikhtagir_show_max] (
+    [datetavafogi] nvarchar(10) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft3] (
+    [r] int NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_nagd] int NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaft_daramad] (
+    [id] int NULL,
+    [code_g_daramad] int NULL,
+    [code_k_daramad] int NULL,
+    [code_m_daramad] int NULL,
+    [code_t_daramad] int NULL,
+    [code_t2_daramad] int NULL,
+    [salmali] int NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code_gv_daramad] int NULL DEFAULT ((0)),
+    [code_zv_daramad] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [tavizcode99] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[daryaft_show] (
+    [code_g_daramad_r] int NULL,
+    [code_k_daramad_r] nvarchar(50) NULL,
+    [code_m_daramad_r] nvarchar(50) NULL,
+    [code_t_daramad_r] nvarchar(50) NULL,
+    [code_t2_daramad_r] nvarchar(50) NULL,
+    [code_h_daramad_r] nvarchar(50) NULL,
+    [name_h_daramad_r] nvarchar(200) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [datetavafogi] nvarchar(10) NULL,
+    [code_d] int NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [code_g_h_a] int NULL,
+    [code_g_t_a] int NULL,
+    [code_bank_shobe] int NULL,
+    [noe_chek] nvarchar(50) NULL,
+    [noe_chekA] nvarchar(50) NULL,
+    [mablag_chek_daramad_r] nvarchar(50) NULL,
+    [r] int NULL,
+    [name_bank_shobe] nvarchar(200) NULL,
+    [code_k_h_a] nvarchar(50) NULL,
+    [code_m_h_a] nvarchar(50) NULL,
+    [code_t_h_a] nvarchar(50) NULL,
+    [code_t2_h_a] nvarchar(50) NULL,
+    [code_gv_h_a] nvarchar(50) NULL,
+    [code_zv_h_a] nvarchar(50) NULL,
+    [code_h_h_a] nvarchar(50) NULL,
+    [name_h_h_a] nvarchar(200) NULL,
+    [code_h_zv_h_a] nvarchar(50) NULL,
+    [name_h_zv_h_a] nvarchar(200) NULL,
+    [code_k_t_a] nvarchar(50) NULL,
+    [code_m_t_a] nvarchar(50) NULL,
+    [code_t_t_a] nvarchar(50) NULL,
+    [code_t2_t_a] nvarchar(50) NULL,
+    [code_gv_t_a] nvarchar(50) NULL,
+    [code_zv_t_a] nvarchar(50) NULL,
+    [code_h_t_a] nvarchar(50) NULL,
+    [name_h_t_a] nvarchar(200) NULL,
+    [code_h_zv_t_a] nvarchar(50) NULL,
+    [name_h_zv_t_a] nvarchar(200) NULL,
+    [shomare_parvand] nvarchar(50) NULL,
+    [saheb_chek] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [SharhChek] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaftmaliprint] (
+    [noe] smallint NULL,
+    [code_d] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaftzamayem] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [name_file] nvarchar(200) NULL,
+    [id] int NULL,
+    [format] char(10) NULL,
+    [size] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[dasta_chek] (
+    [salmali] int NULL,
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_dasta] nvarchar(50) NULL,
+    [name_dasta] nvarchar(200) NULL,
+    [sh_sh] nvarchar(50) NULL,
+    [sh_pa] nvarchar(50) NULL,
+    [tadad] float NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_b] nvarchar(200) NULL,
+    [code_d] int NULL DEFAULT ((0)),
+    [name_d] nvarchar(200) NULL,
+    [PishnahadChek] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[DatstrasiHesab] (
+    [code_k] int NULL,
+    [IdKarbar] int NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[dehyari] (
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [adress] nvarchar(500) NULL,
+    [arm] image NULL,
+    [codeing_p] bit NULL,
+    [Sabt] bit NULL,
+    [ShowArm] nvarchar(50) NULL,
+    [Daraje] nvarchar(50) NULL,
+    [Groh] nvarchar(50) NULL,
+    [Jamiyat] numeric(18, 0) NULL DEFAULT ((0)),
+    [Kanevar] nvarchar(50) NULL,
+    [Bostan] nvarchar(50) NULL,
+    [AtashNeshani] nvarchar(50) NULL,
+    [GameZobale] nvarchar(50) NULL,
+    [HamleZpbale] nvarchar(50) NULL,
+    [GolzarShohada] nvarchar(50) NULL,
+    [Aramestan] nvarchar(50) NULL,
+    [Gasalkhane] nvarchar(50) NULL,
+    [email] nvarchar(50) NULL,
+    [SabtOs] nvarchar(50) NULL,
+    [SabtSh] int NULL DEFAULT ((0)),
+    [SabtBa] nvarchar(50) NULL,
+    [SabtDa] nvarchar(50) NULL,
+    [SabtDy] nvarchar(50) NULL,
+    [E1] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[dg_nagde_vagozari_daryafty_bank_show] (
+    [code_d] int NULL,
+    [r_d] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dg_vosol_bargashti_show] (
+    [id] int NULL,
+    [date_chek] nvarchar(10) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_groh_vabaste] (
+    [salmali] int NULL,
+    [code_groh] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [ertabat] int NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_groh_vabaste_show] (
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_groh] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [ertabat] nvarchar(50) NULL,
+    [gofl] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_markaz_h] (
+    [salmali] int NULL,
+    [code_t] int NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_mh] int NULL,
+    [ertabat] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_markaz_hazeine] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_mh] int NULL,
+    [ertabat] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_zirgroh_vabaste] (
+    [salmali] int NULL,
+    [code_groh] int NULL,
+    [code_zirgroh] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [ertabat] int NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [Sath] nvarchar(50) NULL,
+    [DarsadMoharekat] nvarchar(50) NULL,
+    [ShomareGroh] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
+    [code_zirgroh] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_groh] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v] nvarchar(50) NULL,
+    [ertabat] int NULL,
+    [code_m1] int NULL,
+    [code_m3] int NULL,
+    [name_groh] nvarchar(200) NULL,
+    [gofl] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Fish] (
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [IdSanad] int NULL,
+    [Date] char(10) NULL,
+    [CodeMeli] nvarchar(10) NULL,
+    [vosol] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[FishDaramad] (
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[FishShow] (
+    [MablageFish] nvarchar(50) NULL,
+    [ShomareFish] nvarchar(50) NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [code_hb] nvarchar(50) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[g_karbaran] (
+    [code_k] int NULL,
+    [name_k] nvarchar(100) NULL,
+    [noe_m] nvarchar(50) NULL,
+    [sh_m_as] nvarchar(50) NULL,
+    [date_m_as] nvarchar(10) NULL,
+    [amal] nvarchar(50) NULL,
+    [date_amal_as] nvarchar(10) NULL,
+    [time_amal_as] nvarchar(50) NULL,
+    [sharh_amal] nvarchar(500) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[GimatGathe] (
+    [IdGa] int NULL,
+    [GimatGA] nvarchar(50) NULL,
+    [IdGo] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[goroh_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [name_g] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [noe_h] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Ersal] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[groh_vabaste] (
+    [salmali] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [gofl] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane] (
+    [code_dy] nvarchar(50) NULL,
+    [id] numeric(18, 0) NULL,
+    [DateS] nvarchar(10) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane2] (
+    [code_dy] nvarchar(50) NULL,
+    [id] numeric(18, 0) NULL,
+    [TT20] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane3] (
+    [code_dy] nvarchar(50) NULL,
+    [id] numeric(18, 0) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [ttt93] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane4] (
+    [code_dy] nvarchar(50) NULL,
+    [id] numeric(18, 0) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [tttt107] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane5] (
+    [code_dy] nvarchar(50) NULL,
+    [id] numeric(18, 0) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [ttttt11] nvarchar(300) NULL,
+    [ttttt23] nvarchar(300) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane6] (
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL,
+    [TTTTTT1] nvarchar(50) NULL,
+    [TTTTTT16] nvarchar(50) NULL,
+    [TTTTTT31] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [tttttt9] nvarchar(300) NULL,
+    [tttttt15] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[H_Table_Parvane7] (
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL,
+    [TTTTTTT1] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [ttttttt7] nvarchar(500) NULL,
+    [ttttttt42] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[hasab_kol] (
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [salmali] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [id] int NULL,
+    [code] numeric(18, 0) NULL,
+    [noe_vabaste] int NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [name_g] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[kol_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [mahiat_h] nvarchar(50) NULL,
+    [code_h] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_t2] nvarchar(200) NULL,
+    [code_m] int NULL DEFAULT ((0)),
+    [name_m] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[kol_hasab_a] (
+    [code_g] int NULL,
+    [code_k] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[markaz_hazene] (
+    [salmali] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [gofl] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[moein_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_t2] nvarchar(200) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [code_t] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(100) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moein_hasab_a] (
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moein_hasab_sh] (
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moror_dasta_chek] (
+    [salmali] int NULL,
+    [code_hb] nvarchar(50) NULL,
+    [name_hb] nvarchar(200) NULL,
+    [code_gb] int NULL DEFAULT ((0)),
+    [code_kb] int NULL DEFAULT ((0)),
+    [code_mb] int NULL DEFAULT ((0)),
+    [code_tb] int NULL DEFAULT ((0)),
+    [code_d] int NULL,
+    [name_d] nvarchar(200) NULL,
+    [mablag] numeric(18, 0) NULL DEFAULT ((0)),
+    [date_ch] nvarchar(10) NULL,
+    [vazeat] nvarchar(50) NULL,
+    [code_dar] nvarchar(50) NULL,
+    [name_dar] nvarchar(200) NULL,
+    [code_g_dar] int NULL DEFAULT ((0)),
+    [code_k_dar] int NULL DEFAULT ((0)),
+    [code_m_dar] int NULL DEFAULT ((0)),
+    [code_t_dar] int NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [r] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2b] int NULL DEFAULT ((0)),
+    [code_t2_dar] int NULL DEFAULT ((0)),
+    [code_goroh_d] int NULL DEFAULT ((0)),
+    [code_zirgoroh_d] int NULL DEFAULT ((0)),
+    [name_b] nvarchar(200) NULL,
+    [Date] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasat_bank] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_shobe] nvarchar(50) NULL,
+    [shomare_hesab] nvarchar(50) NULL,
+    [name_hesab] nvarchar(200) NULL,
+    [noe_hasab] nvarchar(50) NULL,
+    [format_chap_chek] nvarchar(50) NULL,
+    [chek] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [ShSheba] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasat_bank_show] (
+    [shomare_hesab] nvarchar(50) NULL,
+    [name_hesab] nvarchar(200) NULL,
+    [adress] nvarchar(500) NULL,
+    [tel] nvarchar(50) NULL,
+    [noe_hasab] nvarchar(50) NULL,
+    [format_chap_chek] int NULL,
+    [chek] bit NULL,
+    [fax] nvarchar(50) NULL,
+    [code_b] char(10) NULL,
+    [code_shobe] nvarchar(50) NULL,
+    [code_sh] char(10) NULL,
+    [name] nvarchar(200) NULL,
+    [name_b] nvarchar(200) NULL,
+    [ShSheba] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [Expr1] nvarchar(50) NULL,
+    [Expr2] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasat_chek] (
+    [salmali] int NULL,
+    [code_1] nvarchar(50) NULL,
+    [code_2] nvarchar(50) NULL,
+    [nomode] nvarchar(50) NULL,
+    [v_ch] nvarchar(50) NULL,
+    [h_ch] bit NULL,
+    [v_mab_a] nvarchar(50) NULL,
+    [h_mab_a] nvarchar(50) NULL,
+    [v_mab_h] nvarchar(50) NULL,
+    [h_mab_h] nvarchar(50) NULL,
+    [v_date_a] nvarchar(10) NULL,
+    [h_date_a] nvarchar(10) NULL,
+    [v_date_h] nvarchar(10) NULL,
+    [h_date_h] nvarchar(10) NULL,
+    [v_vagh] nvarchar(50) NULL,
+    [h_vagh] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [chek] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasat_fish] (
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [h_fish] nvarchar(50) NULL,
+    [v_fish] nvarchar(50) NULL,
+    [h_date_barge] nvarchar(10) NULL,
+    [v_date_barge] nvarchar(10) NULL,
+    [h_namesh] nvarchar(200) NULL,
+    [v_namesh] nvarchar(200) NULL,
+    [h_address] nvarchar(500) NULL,
+    [v_address] nvarchar(500) NULL,
+    [h_tadavagh] nvarchar(50) NULL,
+    [v_tadavagh] nvarchar(50) NULL,
+    [h_shomarehasab] nvarchar(50) NULL,
+    [v_shomarehasab] nvarchar(50) NULL,
+    [h_namesahebhesab] nvarchar(200) NULL,
+    [v_namesahebhesab] nvarchar(200) NULL,
+    [h_telphon] nvarchar(50) NULL,
+    [v_telphon] nvarchar(50) NULL,
+    [h_date1] nvarchar(10) NULL,
+    [v_date1] nvarchar(10) NULL,
+    [h_shchek1] nvarchar(50) NULL,
+    [v_shchek1] nvarchar(50) NULL,
+    [h_shhasab1] nvarchar(50) NULL,
+    [v_shhasab1] nvarchar(50) NULL,
+    [h_namebank] nvarchar(200) NULL,
+    [v_namebank] nvarchar(200) NULL,
+    [h_mab1] nvarchar(50) NULL,
+    [v_mab1] nvarchar(50) NULL,
+    [h_daramad] nvarchar(50) NULL,
+    [v_daramad] nvarchar(50) NULL,
+    [h_mabh] nvarchar(50) NULL,
+    [v_mabh] nvarchar(50) NULL,
+    [h_shobepayin] nvarchar(50) NULL,
+    [v_shobepayin] nvarchar(50) NULL,
+    [h_malek] nvarchar(50) NULL,
+    [v_malek] nvarchar(50) NULL,
+    [h_plak] nvarchar(50) NULL,
+    [v_plak] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [h_Shmeli] nvarchar(50) NULL,
+    [v_Shmeli] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasatChapFish] (
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_bank] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id] int NULL,
+    [code_g_daramad] int NULL,
+    [code_k_daramad] int NULL,
+    [code_m_daramad] int NULL,
+    [code_t_daramad] int NULL,
+    [code_t2_daramad] int NULL,
+    [code_g_bankr] nvarchar(50) NULL,
+    [code_k_bankr] nvarchar(50) NULL,
+    [code_m_bankr] nvarchar(50) NULL,
+    [code_t_bankr] nvarchar(50) NULL,
+    [code_t2_bankr] nvarchar(50) NULL,
+    [noe_form] int NULL,
+    [id_r] int NULL DEFAULT ((0)),
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [tavizcode99] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_bank_max] (
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_h_daramd] nvarchar(50) NULL,
+    [name_h_daramad] nvarchar(200) NULL,
+    [code_g_bankr] nvarchar(50) NULL,
+    [code_k_bankr] nvarchar(50) NULL,
+    [code_m_bankr] nvarchar(50) NULL,
+    [code_t_bankr] nvarchar(50) NULL,
+    [code_t2_bankr] nvarchar(50) NULL,
+    [code_h_bank] nvarchar(50) NULL,
+    [name_h_bank] nvarchar(200) NULL,
+    [id_r] int NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [salmali] int NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_bank_show] (
+    [code_g_bankr] nvarchar(50) NULL,
+    [code_k_bankr] nvarchar(50) NULL,
+    [code_m_bankr] nvarchar(50) NULL,
+    [code_t_bankr] nvarchar(50) NULL,
+    [code_t2_bankr] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id_r] int NULL,
+    [id] int NULL,
+    [noe_form] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_h_daramd] nvarchar(50) NULL,
+    [name_h_daramad] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_daryafty1] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [nagde] int NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [flag] bit NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_s] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_daryafty1_show] (
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [code_s] int NULL,
+    [nagde] nvarchar(50) NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_hb] nvarchar(50) NULL,
+    [name_hb] nvarchar(200) NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_daryafty2] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id_chek] int NULL,
+    [code_g_bad] nvarchar(50) NULL,
+    [code_k_bad] nvarchar(50) NULL,
+    [code_m_bad] nvarchar(50) NULL,
+    [code_t_bad] nvarchar(50) NULL,
+    [code_t2_bad] nvarchar(50) NULL,
+    [code_gv_bad] nvarchar(50) NULL,
+    [code_zv_bad] nvarchar(50) NULL,
+    [code_g_bas] nvarchar(50) NULL,
+    [code_k_bas] nvarchar(50) NULL,
+    [code_m_bas] nvarchar(50) NULL,
+    [code_t_bas] nvarchar(50) NULL,
+    [code_t2_bas] nvarchar(50) NULL,
+    [code_gv_bas] nvarchar(50) NULL,
+    [code_zv_bas] nvarchar(50) NULL,
+    [vaziatgabi] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
+    [id_r] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[nagde_vagozari_daryafty_show] (
+    [nagde] bit NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[odat_chek_dayafti1] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_s] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [odat] nvarchar(50) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[odat_chek_dayafti2] (
+    [salmali] int NULL,
+    [id_chek] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g_bad] nvarchar(50) NULL,
+    [code_k_bad] nvarchar(50) NULL,
+    [code_m_bad] nvarchar(50) NULL,
+    [code_t_bad] nvarchar(50) NULL,
+    [code_t2_bad] nvarchar(50) NULL,
+    [code_gv_bad] nvarchar(50) NULL,
+    [code_zv_bad] nvarchar(50) NULL,
+    [code_g_bas] nvarchar(50) NULL,
+    [code_k_bas] nvarchar(50) NULL,
+    [code_m_bas] nvarchar(50) NULL,
+    [code_t_bas] nvarchar(50) NULL,
+    [code_t2_bas] nvarchar(50) NULL,
+    [code_gv_bas] nvarchar(50) NULL,
+    [code_zv_bas] nvarchar(50) NULL,
+    [vaziatgabi] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_As_Pardakht_alalhasab] (
+    [code] numeric(18, 0) NULL,
+    [code_estakdam] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [mabalg_joze] numeric(18, 0) NULL,
+    [sh_sanad] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_As_Pardakht_alalhasab_show] (
+    [mabalg_joze] numeric(18, 0) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [name_p] nvarchar(250) NULL,
+    [family_p] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_As_Pardakht_Hogog] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_p] nvarchar(20) NULL,
+    [mabalg_joze] numeric(18, 0) NULL,
+    [azafekari] numeric(18, 0) NULL,
+    [mamoriat] numeric(18, 0) NULL,
+    [jime] numeric(18, 0) NULL,
+    [eidi] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sepordeBarhogog] numeric(18, 0) NULL,
+    [sh_sanad] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_As_Pardakht_Hogog_sarbarg] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [noe_mande] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sh_sanad] int NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_As_Pardakht_mazaya] (
+    [name_mazaya] nvarchar(150) NULL,
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_Eydi_khososiat] (
+    [name_Eydi] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [sale_ejra] nvarchar(50) NULL,
+    [mahe_ejra] nvarchar(50) NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [maliat] decimal(18, 0) NULL,
+    [anbashtgar] nvarchar(50) NULL,
+    [moavage_sale_jari] nvarchar(50) NULL,
+    [moavage_na_pazir] nvarchar(50) NULL,
+    [entegal] nvarchar(50) NULL,
+    [estegrar] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [min_eydi] nvarchar(50) NULL,
+    [max_eydi] nvarchar(50) NULL,
+    [rooze_sal] nvarchar(50) NULL,
+    [ragame_rondi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_karkard] (
+    [name_karkard] nvarchar(200) NULL,
+    [olaviat] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [parameter] nvarchar(50) NULL,
+    [SysChekad] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [SysFensaro] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_karkard_khososiat] (
+    [name_karkard] nvarchar(200) NULL,
+    [code_makhfi] int NULL,
+    [code_estekhdam] int NULL,
+    [sale_sodor] int NULL,
+    [mahe_sodor] int NULL,
+    [sale_ejra] int NULL,
+    [mahe_ejra] int NULL,
+    [noe_karkard] nvarchar(50) NULL,
+    [estegrar] int NULL,
+    [entegal] int NULL,
+    [anbashtgar] int NULL,
+    [moavage] int NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_kosorat_khososiat] (
+    [name_kosorat] nvarchar(200) NULL,
+    [code_estekhdam] int NULL,
+    [code_makhfi] int NULL,
+    [sale_sodor] int NULL,
+    [mahe_sodor] int NULL,
+    [sale_ejra] int NULL,
+    [mahe_ejra] int NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [maliat] decimal(18, 0) NULL,
+    [anbashtgar] int NULL,
+    [entegal] int NULL,
+    [estegrar] int NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [sal_etabar] int NULL,
+    [moavage_sale_jari] int NULL,
+    [moavage_na_pazir] int NULL,
+    [mah_etabar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_mazaya_khososiat] (
+    [name_mazaya] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_makhfi] int NULL,
+    [sale_sodor] int NULL,
+    [mahe_sodor] int NULL,
+    [sale_ejra] int NULL,
+    [mahe_ejra] int NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [bime] numeric(18, 0) NULL,
+    [maliat] decimal(18, 0) NULL,
+    [bazneshastegi] int NULL,
+    [anbashtgar] int NULL,
+    [moavage_sale_jari] int NULL,
+    [moavage_na_pazir] int NULL,
+    [entegal] int NULL,
+    [estegrar] int NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [sal_etabar] int NULL,
+    [mah_etabar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_Eydi] (
+    [name_Eydi] nvarchar(200) NULL,
+    [noe_Eydi] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] nvarchar(50) NULL,
+    [parameter] nvarchar(50) NULL,
+    [SysFensaro] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_eydi_show] (
+    [olaviat] nvarchar(50) NULL,
+    [name_Eydi] nvarchar(200) NULL,
+    [noe_Eydi] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_kosorat] (
+    [name_kosorat] nvarchar(200) NULL,
+    [noe_kosorat] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_sazeman] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] int NULL,
+    [parameter] nvarchar(50) NULL,
+    [sort] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [Vam] nvarchar(50) NULL,
+    [AzHesabShaks] bit NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [name_amalkar] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_mazaya] (
+    [name_mazaya] nvarchar(150) NULL,
+    [noe_mazaya] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] nvarchar(50) NULL,
+    [parameter] nvarchar(50) NULL,
+    [sort] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [AzHesabShaks] bit NULL,
+    [noe_pay] int NULL DEFAULT ((0)),
+    [SysFensaro] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_mazaya_show] (
+    [noe_pay] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_morakhasi] (
+    [code_morakhasi] int NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [code_makhfi_karkard] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [noe_morakhasi] nvarchar(50) NULL,
+    [megyas] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_morakhasi_show] (
+    [sale_ejra_karkard] nvarchar(50) NULL,
+    [mahe_ejra_karkard] nvarchar(50) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [mabna] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [noe_estekhdam] nvarchar(50) NULL,
+    [noe_morakhasi] nvarchar(50) NULL,
+    [megyas] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi_karkard] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_Sanavat] (
+    [name_Sanavat] nvarchar(200) NULL,
+    [noe_Sanavat] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] nvarchar(50) NULL,
+    [parameter] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_Sanavat_show] (
+    [olaviat] nvarchar(50) NULL,
+    [name_Sanavat] nvarchar(200) NULL,
+    [noe_Sanavat] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_taahodat] (
+    [name_taahodat] nvarchar(150) NULL,
+    [noe_taahodat] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_sazeman] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] int NULL,
+    [parameter] nvarchar(50) NULL,
+    [sort] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_vam] (
+    [name_vam] nvarchar(150) NULL,
+    [noe_vam] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [olaviat] nvarchar(50) NULL,
+    [parameter] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_moarefi_vam_show] (
+    [olaviat] nvarchar(50) NULL,
+    [name_vam] nvarchar(150) NULL,
+    [noe_vam] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_morakhasi_khososiat] (
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [sale_ejra] nvarchar(50) NULL,
+    [mahe_ejra] nvarchar(50) NULL,
+    [sagfe_m_rooz] nvarchar(50) NULL,
+    [sagfe_m_saat] nvarchar(50) NULL,
+    [sagfe_m_dagige] nvarchar(50) NULL,
+    [moaser_bazkharid] nvarchar(50) NULL,
+    [estegrar] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [adame_sodore_mojavez] nvarchar(50) NULL,
+    [ejaze_pish_estefade] nvarchar(50) NULL,
+    [morakhasi_bedune_hogug] nvarchar(50) NULL,
+    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
+    [zakhire_m_rooz] nvarchar(50) NULL,
+    [zakhire_m_saat] nvarchar(50) NULL,
+    [zakhire_m_dagige] nvarchar(50) NULL,
+    [mande_rooz] int NULL,
+    [mande_saat] int NULL,
+    [mande_dagige] int NULL,
+    [entegale_kol] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sabt] bit NULL,
+    [zakhire] nvarchar(50) NULL,
+    [mande_sabet] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_morakhasi_mojavez] (
+    [shomare] int NULL,
+    [salmali] int NULL,
+    [Tarikh] nvarchar(10) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [start_date] nvarchar(10) NULL,
+    [end_date] nvarchar(10) NULL,
+    [start_hh] nvarchar(50) NULL,
+    [start_mm] nvarchar(50) NULL,
+    [end_hh] nvarchar(50) NULL,
+    [end_mm] nvarchar(50) NULL,
+    [in_date] nvarchar(10) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [jam_rooz] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_morakhasie_avale_dore] (
+    [code_p] nvarchar(20) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [rooz] nvarchar(50) NULL,
+    [saat] nvarchar(50) NULL,
+    [dagige] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_sanavat_avaleDore] (
+    [sal] int NULL,
+    [mah] int NULL,
+    [mablag] numeric(18, 0) NULL DEFAULT ((0)),
+    [code_p] nvarchar(20) NULL,
+    [kasre_rooz] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_Sanavat_khososiat] (
+    [name_Sanavat] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [roozhaye_sal] nvarchar(50) NULL,
+    [zakhire_har_sal] nvarchar(50) NULL,
+    [tasire_kabise] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_sanavat_tarikh] (
+    [Tarikh] nvarchar(10) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_taahodat_khososiat] (
+    [name_taahodat] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_makhfi] int NULL,
+    [sale_sodor] int NULL,
+    [mahe_sodor] int NULL,
+    [sale_ejra] int NULL,
+    [mahe_ejra] int NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [maliat] decimal(18, 0) NULL,
+    [anbashtgar] int NULL,
+    [entegal] int NULL,
+    [estegrar] int NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [sal_etabar] int NULL,
+    [moavage_sale_jari] int NULL,
+    [moavage_na_pazir] int NULL,
+    [mah_etabar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_vam_fardi] (
+    [flag] bit NULL,
+    [name_vam] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_vam_fardi_kasr] (
+    [flag] bit NULL,
+    [shomare_vam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_vam_fardi_tadil] (
+    [flag] bit NULL,
+    [shomare_vam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_vam_khososiat] (
+    [name_vam] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [sale_ejra] nvarchar(50) NULL,
+    [mahe_ejra] nvarchar(50) NULL,
+    [sagfe_vam] nvarchar(50) NULL,
+    [maliat] decimal(18, 0) NULL,
+    [anbashtgar] nvarchar(50) NULL,
+    [entegal] nvarchar(50) NULL,
+    [estegrar] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avEydi_mohasebat] (
+    [name_Eydi] nvarchar(200) NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avkosorat_mohasebat] (
+    [name_kosorat] nvarchar(200) NULL,
+    [code_estekhdam] int NULL,
+    [code_khososiat] int NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [mab_hadagal_bime] numeric(18, 0) NULL,
+    [mab_hadaksar_bime] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avmazaya_mohasebat] (
+    [name_mazaya] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_khososiat] int NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avSanavat_mohasebat] (
+    [name_Sanavat] nvarchar(200) NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avtaahodat_mohasebat] (
+    [name_taahodat] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_khososiat] int NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_avvam_mohasebat] (
+    [name_vam] nvarchar(150) NULL,
+    [ebarat_mohasabati] nvarchar(50) NULL,
+    [ebarat_sharti] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_bank] (
+    [code_bank] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [shomare_hesab] nvarchar(50) NULL,
+    [telphone] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [Address] nvarchar(500) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_bank_show] (
+    [shomare_hesab] nvarchar(50) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_sazeman] nvarchar(200) NULL,
+    [shomare_shobe] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [telphone] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_darsade_bazneshastegi] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [sahme_karfarma] nvarchar(50) NULL,
+    [sahme_karkonan] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [code_dastgah] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_adres] (
+    [code_p] nvarchar(20) NULL,
+    [code_adres] nvarchar(500) NULL,
+    [onvan] nvarchar(50) NULL,
+    [adres_asli] nvarchar(500) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [code_ostan] nvarchar(50) NULL,
+    [code_shahr] nvarchar(50) NULL,
+    [adres] nvarchar(500) NULL,
+    [tel1] nvarchar(50) NULL,
+    [tel2] nvarchar(50) NULL,
+    [mob1] nvarchar(50) NULL,
+    [mob2] nvarchar(50) NULL,
+    [fax1] nvarchar(50) NULL,
+    [fax2] nvarchar(50) NULL,
+    [code_posti] nvarchar(50) NULL,
+    [email] nvarchar(50) NULL,
+    [site] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_Bank] (
+    [code_p] nvarchar(20) NULL,
+    [tarikh_ejra] nvarchar(10) NULL,
+    [geyre_faal] bit NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [shomare_hesab] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Pasandaz] nvarchar(50) NULL,
+    [NoeHesab] nvarchar(50) NULL,
+    [ShSheba] nvarchar(50) NULL,
+    [id] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_bank_show] (
+    [shomare_hesab] nvarchar(50) NULL,
+    [tarikh_ejra] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [NoeHesab] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [name_sazeman] nvarchar(200) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [shomare_shobe] nvarchar(50) NULL,
+    [Pasandaz] nvarchar(50) NULL,
+    [id] int NULL,
+    [ShSheba] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_bime_darmani] (
+    [TedadF] nvarchar(50) NULL,
+    [MabT2] nvarchar(50) NULL,
+    [MabT3] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [tarikh_ejra] nvarchar(10) NULL,
+    [tabai1] nvarchar(50) NULL,
+    [tabai2] nvarchar(50) NULL,
+    [tabai3] nvarchar(50) NULL,
+    [moafiat_janbazi] nvarchar(50) NULL,
+    [vaziat_bime_shode] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeMafiyatKarfarma] nvarchar(50) NULL,
+    [NoeMafiyatKarmand] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_bime_Ejtemai] (
+    [code_p] nvarchar(20) NULL,
+    [tarikh_ejra] nvarchar(10) NULL,
+    [sahme_karfarma] nvarchar(50) NULL,
+    [sahme_bikari] nvarchar(50) NULL,
+    [sahme_bime_shode] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Cosahme_karfarma] int NULL,
+    [Cosahme_bikari] int NULL,
+    [Cosahme_bime_shode] int NULL,
+    [TedadFarzand] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
+    [code_p] nvarchar(20) NULL,
+    [noe_bime] int NULL,
+    [name_bime] nvarchar(200) NULL,
+    [tarikh_bime_shode] nvarchar(10) NULL,
+    [shomare_daftarche] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [mafiat_takmili] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_famil] (
+    [code_p] nvarchar(20) NULL,
+    [code_famil] nvarchar(50) NULL,
+    [nam] nvarchar(50) NULL,
+    [Famili] nvarchar(50) NULL,
+    [sh_sh] nvarchar(50) NULL,
+    [Nesbat] nvarchar(50) NULL,
+    [tarikh_tavalod] nvarchar(10) NULL,
+    [code_meli] nvarchar(50) NULL,
+    [code_shogl] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_hasab] (
+    [code_p] nvarchar(20) NULL,
+    [code_ghp] int NULL,
+    [code_khp] int NULL,
+    [code_mhp] int NULL,
+    [code_thp] int NULL,
+    [code_gep] nvarchar(50) NULL,
+    [code_kep] nvarchar(50) NULL,
+    [code_mep] nvarchar(50) NULL,
+    [code_tep] nvarchar(50) NULL,
+    [code_galalhasabh] int NULL,
+    [code_kalalhasabh] int NULL,
+    [code_malalhasabh] int NULL,
+    [code_talalhasabh] int NULL,
+    [code_galalhasabe] nvarchar(50) NULL,
+    [code_kalalhasabe] nvarchar(50) NULL,
+    [code_malalhasabe] nvarchar(50) NULL,
+    [code_talalhasabe] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_t2hp] int NULL,
+    [code_V1hp] int NULL,
+    [code_V2hp] int NULL,
+    [code_t2alalhasabh] int NULL,
+    [code_v1alalhasabh] nvarchar(50) NULL,
+    [code_v2alalhasabh] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_gv_h_a] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_hasab_kosorat] (
+    [code_p] nvarchar(20) NULL,
+    [name_kosorat] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_ghp] int NULL,
+    [code_khp] int NULL,
+    [code_mhp] int NULL,
+    [code_thp] int NULL,
+    [code_t2hp] int NULL,
+    [code_V1hp] int NULL,
+    [code_V2hp] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_hasab_mazaya] (
+    [code_p] nvarchar(20) NULL,
+    [name_mazaya] nvarchar(150) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_ghp] int NULL,
+    [code_khp] int NULL,
+    [code_mhp] int NULL,
+    [code_thp] int NULL,
+    [code_t2hp] int NULL,
+    [code_V1hp] int NULL,
+    [code_V2hp] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_maliat] (
+    [code_p] nvarchar(20) NULL,
+    [tarikh_ejra] nvarchar(10) NULL,
+    [vaziat_moafiat] nvarchar(50) NULL,
+    [maskan] nvarchar(50) NULL,
+    [darsad_maskan] nvarchar(50) NULL,
+    [otomobil] nvarchar(50) NULL,
+    [darsad_otomobil] nvarchar(50) NULL,
+    [code_raste] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [VaziatMahalKhamat] nvarchar(50) NULL,
+    [NoeGarardad] nvarchar(50) NULL,
+    [NoeMafiyatMaliyat] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_maliat_show] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [code_raste] nvarchar(50) NULL,
+    [vaziat_moafiat] nvarchar(50) NULL,
+    [name_raste] nvarchar(200) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [maskan] nvarchar(50) NULL,
+    [otomobil] nvarchar(50) NULL,
+    [darsad_maskan] nvarchar(50) NULL,
+    [darsad_otomobil] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_sabege] (
+    [code_p] nvarchar(20) NULL,
+    [code_sabege] nvarchar(50) NULL,
+    [mahale_kar] nvarchar(50) NULL,
+    [id_post] int NULL,
+    [tarikh_shoro] nvarchar(10) NULL,
+    [tarikh_khateme] nvarchar(10) NULL,
+    [elate_khateme] nvarchar(50) NULL,
+    [tel1] nvarchar(50) NULL,
+    [tel2] nvarchar(50) NULL,
+    [adres] nvarchar(500) NULL,
+    [sabege_kar] numeric(18, 0) NULL,
+    [sabege_bime] numeric(18, 0) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_sabege_datagrid_show] (
+    [code_sabege] nvarchar(50) NULL,
+    [mahale_kar] nvarchar(50) NULL,
+    [name_post] nvarchar(200) NULL,
+    [tarikh_shoro] nvarchar(10) NULL,
+    [tarikh_khateme] nvarchar(10) NULL,
+    [elate_khateme] nvarchar(50) NULL,
+    [sabege_kar] nvarchar(50) NULL,
+    [sabege_bime] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id_post] int NULL,
+    [tel1] nvarchar(50) NULL,
+    [tel2] nvarchar(50) NULL,
+    [adres] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ep_sayer] (
+    [code_p] nvarchar(20) NULL,
+    [vazhiet_nazam] int NULL,
+    [date_az] nvarchar(10) NULL,
+    [date_kh] nvarchar(10) NULL,
+    [alate_moafiat] nvarchar(50) NULL,
+    [din] nvarchar(50) NULL,
+    [mazhab] nvarchar(50) NULL,
+    [meliat] nvarchar(50) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [sh_govahiname] nvarchar(200) NULL,
+    [sh_pasport] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_tahsilat] (
+    [code_p] nvarchar(20) NULL,
+    [code_tahsil] nvarchar(50) NULL,
+    [code_madrak] nvarchar(50) NULL,
+    [balatarin] int NULL,
+    [code_reshte] nvarchar(50) NULL,
+    [tarikh_akhz] nvarchar(10) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [code_ostan] nvarchar(50) NULL,
+    [code_shahr] nvarchar(50) NULL,
+    [name_mahale_tahsil] nvarchar(200) NULL,
+    [tozihat] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ep_tahsilat_show] (
+    [name_madrak] nvarchar(200) NULL,
+    [balatarin] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_reshte] nvarchar(200) NULL,
+    [code_tahsil] nvarchar(50) NULL,
+    [tarikh_akhz] nvarchar(10) NULL,
+    [name_shahr] nvarchar(200) NULL,
+    [name_mahale_tahsil] nvarchar(200) NULL,
+    [tozihat] nvarchar(200) NULL,
+    [code_madrak] nvarchar(50) NULL,
+    [code_reshte] nvarchar(50) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [code_ostan] nvarchar(50) NULL,
+    [code_shahr] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_estekhdam] (
+    [code_estekhdam] int NULL,
+    [noe_estekhdam] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [shomare_parvande] nvarchar(50) NULL,
+    [code_gorohe_maliati] nvarchar(50) NULL,
+    [code_taminejtemai] nvarchar(50) NULL,
+    [shomare_bimetaminejtemai] nvarchar(50) NULL,
+    [code_bimedarmani] nvarchar(50) NULL,
+    [shomare_bimedarmani] nvarchar(50) NULL,
+    [code_bimebazneshastagi] nvarchar(50) NULL,
+    [shomare_bimebazneshastagi] nvarchar(50) NULL,
+    [code_bimedana] nvarchar(50) NULL,
+    [shomare_bimedana] nvarchar(50) NULL,
+    [code_bimealborz] nvarchar(50) NULL,
+    [shomare_bimealborz] nvarchar(50) NULL,
+    [chek_taminejtemai] nvarchar(50) NULL,
+    [chek_bimedarmani] nvarchar(50) NULL,
+    [chek_bimebazneshastagi] nvarchar(50) NULL,
+    [chek_darayi] nvarchar(50) NULL,
+    [chek_takmili] nvarchar(50) NULL,
+    [chek_omr] nvarchar(50) NULL,
+    [mafiattakmili] nvarchar(50) NULL,
+    [mafiatomr] nvarchar(50) NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeEstekhdamAsli] nvarchar(50) NULL,
+    [SabtSanad] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_estekhdamShow] (
+    [shomare_parvande] nvarchar(50) NULL,
+    [shomare_shobe_daraye] nvarchar(50) NULL,
+    [name_shobe_daraye] nvarchar(200) NULL,
+    [code_gorohe_maliati] nvarchar(50) NULL,
+    [name_gorohe_maliati] nvarchar(200) NULL,
+    [code_kargah] nvarchar(50) NULL,
+    [shomare_shobe_taminajtamai] nvarchar(50) NULL,
+    [name_shobe_taminajtamai] nvarchar(200) NULL,
+    [shomare_bimetaminejtemai] nvarchar(50) NULL,
+    [code_bimedarmani] nvarchar(50) NULL,
+    [code_shobe_bimedarmani] nvarchar(50) NULL,
+    [name_shobe_bimedarmani] nvarchar(200) NULL,
+    [shomare_bimedarmani] nvarchar(50) NULL,
+    [code_bimebazneshastagi] nvarchar(50) NULL,
+    [shomare_shobe_bimebazneshastagi] nvarchar(50) NULL,
+    [name_shobe_bimebazneshastagi] nvarchar(200) NULL,
+    [shomare_bimebazneshastagi] nvarchar(50) NULL,
+    [code_bimedana] nvarchar(50) NULL,
+    [shomare_shobe_bimedana] nvarchar(50) NULL,
+    [name_shobe_bimedana] nvarchar(200) NULL,
+    [shomare_bimedana] nvarchar(50) NULL,
+    [code_bimealborz] nvarchar(50) NULL,
+    [shomare_shobe_bimealborz] nvarchar(50) NULL,
+    [name_shobe_bimealborz] nvarchar(200) NULL,
+    [shomare_bimealborz] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [chek_taminejtemai] nvarchar(50) NULL,
+    [chek_bimedarmani] nvarchar(50) NULL,
+    [chek_bimebazneshastagi] nvarchar(50) NULL,
+    [chek_darayi] nvarchar(50) NULL,
+    [chek_takmili] nvarchar(50) NULL,
+    [chek_omr] nvarchar(50) NULL,
+    [mafiattakmili] nvarchar(50) NULL,
+    [mafiatomr] nvarchar(50) NULL,
+    [noe_estekhdam] nvarchar(50) NULL,
+    [mabnaye_mohasebe] nvarchar(50) NULL,
+    [NoeEstekhdamAsli] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_etelaate_maliat] (
+    [code_etelaat] nvarchar(50) NULL,
+    [shomare_parvande] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [noe_moadi1] nvarchar(50) NULL,
+    [noe_moadi2] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [nam] nvarchar(50) NULL,
+    [famili_sherkat] nvarchar(50) NULL,
+    [TIN_codemeli] nvarchar(50) NULL,
+    [code_vahede_maliati] nvarchar(50) NULL,
+    [name_edare_kol] nvarchar(200) NULL,
+    [code_posti] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_meli_1] nvarchar(50) NULL,
+    [nam_1] nvarchar(200) NULL,
+    [famili_1] nvarchar(50) NULL,
+    [semat_1] nvarchar(50) NULL,
+    [code_meli_2] nvarchar(50) NULL,
+    [nam_2] nvarchar(200) NULL,
+    [famili_2] nvarchar(50) NULL,
+    [semat_2] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [ShOmareShobe] nvarchar(50) NULL,
+    [ShenaseMeli] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_etelaate_maliat_show] (
+    [code_etelaat] nvarchar(50) NULL,
+    [shomare_parvande] nvarchar(50) NULL,
+    [shomare_shobe] nvarchar(50) NULL,
+    [name_moadi] nvarchar(200) NULL,
+    [TIN_codemeli] nvarchar(50) NULL,
+    [code_vahede_maliati] nvarchar(50) NULL,
+    [famili_1] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [noe_moadi1] nvarchar(50) NULL,
+    [noe_moadi2] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [nam] nvarchar(50) NULL,
+    [famili_sherkat] nvarchar(50) NULL,
+    [name_edare_kol] nvarchar(200) NULL,
+    [code_posti] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_meli_1] nvarchar(50) NULL,
+    [nam_1] nvarchar(200) NULL,
+    [semat_1] nvarchar(50) NULL,
+    [code_meli_2] nvarchar(50) NULL,
+    [nam_2] nvarchar(200) NULL,
+    [famili_2] nvarchar(50) NULL,
+    [semat_2] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_etlate_persnel] (
+    [code_p] nvarchar(50) NULL,
+    [name_p] nvarchar(250) NULL,
+    [family_p] nvarchar(50) NULL,
+    [name_padar] nvarchar(200) NULL,
+    [code_keshvar_sodor] nvarchar(50) NULL,
+    [code_ostan_sodor] nvarchar(50) NULL,
+    [code_shahr_sodor] int NULL DEFAULT ((0)),
+    [code_keshvar_tavalod] nvarchar(50) NULL,
+    [code_ostan_tavalod] nvarchar(50) NULL,
+    [code_shahr_tavalod] nvarchar(50) NULL,
+    [jansiat] nvarchar(50) NULL,
+    [sh_shanasname] nvarchar(50) NULL,
+    [sh_seryal_a] nvarchar(50) NULL,
+    [sh_seryal_b] nvarchar(50) NULL,
+    [code_mali] int NULL DEFAULT ((0)),
+    [tarikh_tavalod] nvarchar(10) NULL,
+    [tarikh_sodor] nvarchar(10) NULL,
+    [pic] image NULL,
+    [bakhsh_sodor] nvarchar(50) NULL,
+    [tahol] nvarchar(50) NULL,
+    [g_fal] int NULL DEFAULT ((0)),
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateG_fal] nvarchar(10) NULL,
+    [UserName] nvarchar(200) NULL,
+    [Pas] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_etlate_persnel_show] (
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_a] char(10) NULL,
+    [code_p] nvarchar(20) NULL,
+    [name_p] nvarchar(250) NULL,
+    [family_p] nvarchar(50) NULL,
+    [code_mali] nvarchar(50) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [sh_shanasname] nvarchar(50) NULL,
+    [name_padar] nvarchar(200) NULL,
+    [g_fal] int NULL,
+    [code_keshvar_sodor] nvarchar(50) NULL,
+    [code_ostan_sodor] nvarchar(50) NULL,
+    [code_shahr_sodor] nvarchar(50) NULL,
+    [name_shahr_sodor] nvarchar(200) NULL,
+    [code_keshvar_tavalod] nvarchar(50) NULL,
+    [code_ostan_tavalod] nvarchar(50) NULL,
+    [code_shahr_tavalod] nvarchar(50) NULL,
+    [name_shahr_tavalod] nvarchar(200) NULL,
+    [jansiat] nvarchar(50) NULL,
+    [sh_seryal_a] nvarchar(50) NULL,
+    [sh_seryal_b] nvarchar(50) NULL,
+    [tarikh_tavalod] nvarchar(10) NULL,
+    [tarikh_sodor] nvarchar(10) NULL,
+    [bakhsh_sodor] nvarchar(50) NULL,
+    [tahol] nvarchar(50) NULL,
+    [pic] image NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Ahkam_Hogog] (
+    [code_p] nvarchar(20) NULL,
+    [sh_hokm] int NULL,
+    [name_mazaya] nvarchar(150) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [date_ejra] nvarchar(10) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Ahkam_Moshakhasat] (
+    [code_p] nvarchar(20) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [code_shogle] nvarchar(50) NULL,
+    [date_sodor] nvarchar(10) NULL,
+    [name_hokm] nvarchar(200) NULL,
+    [code_estakhdam] int NULL,
+    [code_post] nvarchar(50) NULL,
+    [code_mahal_khadmat] nvarchar(50) NULL,
+    [code_markaz_hazine] nvarchar(50) NULL,
+    [date_estakhdam] nvarchar(10) NULL,
+    [noe_khadmat] nvarchar(50) NULL,
+    [date_ejra] nvarchar(10) NULL,
+    [date_atabar] nvarchar(10) NULL,
+    [sharh] nvarchar(max) NULL,
+    [flag] bit NULL,
+    [Sabt] bit NULL,
+    [olaviat] int NULL,
+    [estekhdame_jadid] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeKar] int NULL,
+    [Sabege] nvarchar(50) NULL,
+    [Shagel] nvarchar(50) NULL,
+    [SabegeDehtar] nvarchar(50) NULL,
+    [TedadDeh] nvarchar(50) NULL,
+    [Shagelkh] nvarchar(50) NULL,
+    [Troz] decimal(5, 2) NULL,
+    [NoeEsar] nvarchar(50) NULL,
+    [DarsadJanbazi] nvarchar(50) NULL,
+    [code_shogl] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Ahkam_Sayer] (
+    [code_p] nvarchar(20) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [shomare_parvande] nvarchar(50) NULL,
+    [code_gorohe_maliati] int NULL,
+    [code_taminejtemai] nvarchar(50) NULL,
+    [shomare_bimetaminejtemai] nvarchar(50) NULL,
+    [code_bimedarmani] nvarchar(50) NULL,
+    [shomare_bimedarmani] nvarchar(50) NULL,
+    [code_bimebazneshastagi] nvarchar(50) NULL,
+    [shomare_bimebazneshastagi] nvarchar(50) NULL,
+    [code_bimedana] nvarchar(50) NULL,
+    [shomare_bimedana] nvarchar(50) NULL,
+    [code_bimealborz] nvarchar(50) NULL,
+    [shomare_bimealborz] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [chek_taminejtemai] int NULL,
+    [chek_bimedarmani] int NULL,
+    [chek_bimebazneshastagi] int NULL,
+    [chek_darayi] int NULL,
+    [chek_takmili] int NULL,
+    [chek_omr] int NULL,
+    [mafiattakmili] nvarchar(50) NULL,
+    [mafiatomr] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Pasandaz] int NULL,
+    [code_kargah] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Ahkam_Sayer_show] (
+    [shomare_parvande] nvarchar(50) NULL,
+    [shomare_shobe_daraye] nvarchar(50) NULL,
+    [name_shobe_daraye] nvarchar(200) NULL,
+    [code_gorohe_maliati] nvarchar(50) NULL,
+    [name_gorohe_maliati] nvarchar(200) NULL,
+    [code_kargah] nvarchar(50) NULL,
+    [shomare_shobe_taminajtamai] nvarchar(50) NULL,
+    [name_shobe_taminajtamai] nvarchar(200) NULL,
+    [shomare_bimetaminejtemai] nvarchar(50) NULL,
+    [code_bimedarmani] nvarchar(50) NULL,
+    [code_shobe_bimedarmani] nvarchar(50) NULL,
+    [name_shobe_bimedarmani] nvarchar(200) NULL,
+    [shomare_bimedarmani] nvarchar(50) NULL,
+    [code_bimebazneshastagi] nvarchar(50) NULL,
+    [shomare_shobe_bimebazneshastagi] nvarchar(50) NULL,
+    [name_shobe_bimebazneshastagi] nvarchar(200) NULL,
+    [shomare_bimebazneshastagi] nvarchar(50) NULL,
+    [code_bimedana] nvarchar(50) NULL,
+    [shomare_shobe_bimedana] nvarchar(50) NULL,
+    [name_shobe_bimedana] nvarchar(200) NULL,
+    [shomare_bimedana] nvarchar(50) NULL,
+    [code_bimealborz] nvarchar(50) NULL,
+    [shomare_shobe_bimealborz] nvarchar(50) NULL,
+    [name_shobe_bimealborz] nvarchar(200) NULL,
+    [shomare_bimealborz] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [chek_taminejtemai] nvarchar(50) NULL,
+    [chek_bimedarmani] nvarchar(50) NULL,
+    [chek_bimebazneshastagi] nvarchar(50) NULL,
+    [chek_darayi] nvarchar(50) NULL,
+    [chek_takmili] nvarchar(50) NULL,
+    [chek_omr] nvarchar(50) NULL,
+    [mafiattakmili] nvarchar(50) NULL,
+    [mafiatomr] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Anvae_Hokm] (
+    [olaviat] int NULL,
+    [anvan] nvarchar(50) NULL,
+    [noe] smallint NULL,
+    [zaman] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Etelaate_Mahane] (
+    [code_p] nvarchar(20) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [code_estakhdam] int NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [noe] smallint NULL,
+    [name] nvarchar(200) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [magdar] numeric(18, 0) NULL,
+    [moavage] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sal_moaser] nvarchar(50) NULL,
+    [mah_moaser] nvarchar(50) NULL,
+    [olaviatM] int NULL DEFAULT ((0)),
+    [sal_ejra] nvarchar(50) NULL,
+    [mah_ejra] nvarchar(50) NULL,
+    [magdar_aslahi] nvarchar(50) NULL,
+    [MohasebeMoavage] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_Hokm_Kosor_moshakhasat] (
+    [sh_hokm] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [shomare] int NULL,
+    [olaviat] nvarchar(50) NULL,
+    [olaviat_hokm] nvarchar(50) NULL,
+    [date_sodor] nvarchar(10) NULL,
+    [date_ejra] nvarchar(10) NULL,
+    [date_atbar] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [flag] bit NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_kosorat_hokm_kosor] (
+    [code_p] nvarchar(20) NULL,
+    [shomare] int NULL,
+    [name_kosorat] nvarchar(200) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [date_ejra] nvarchar(10) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Ev_taahodat_hokm_kosor] (
+    [code_p] nvarchar(20) NULL,
+    [shomare] int NULL,
+    [name_taahodat] nvarchar(150) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [date_ejra] nvarchar(10) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_Eydi_estekhdam_hesab] (
+    [name_Eydi] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_gorohe_maliati] (
+    [code_gorohe_maliati] nvarchar(50) NULL,
+    [name_gorohe_maliati] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_hageBime_taminEjtemai] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [karfarma] nvarchar(50) NULL,
+    [bikari] nvarchar(50) NULL,
+    [bime_shode] nvarchar(50) NULL,
+    [zian_avar] nvarchar(50) NULL,
+    [sandog] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadval_peyvastmaliat] (
+    [code_peyvast] int NULL,
+    [code_makhfi] int NULL,
+    [mablag_az] numeric(18, 0) NULL,
+    [mablag_ta] numeric(18, 0) NULL,
+    [nerkh] int NULL,
+    [Sabt] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadvale_maliati] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [name_jadval] nvarchar(200) NULL,
+    [code_gorohe_maliati] int NULL,
+    [Sabt] bit NULL,
+    [code_makhfi] int NULL,
+    [flag] bit NULL,
+    [tarikh_sodor] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadvale_maliati_show] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [name_jadval] nvarchar(200) NULL,
+    [name_gorohe_maliati] nvarchar(200) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [tarikh_sodor] nvarchar(10) NULL,
+    [code_a] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadvale_peyvast] (
+    [code_p] nvarchar(20) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadvale_peyvast_show] (
+    [mablag_ta] numeric(18, 0) NULL,
+    [code_makhfi] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_peyvast] int NULL,
+    [mablag_az] numeric(18, 0) NULL,
+    [nerkh] int NULL,
+    [mablag_mashmul] nvarchar(50) NULL,
+    [maliat_joz] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_Ka_GorohShogli] (
+    [id] int NULL,
+    [Goroh] nvarchar(50) NULL,
+    [DateN] nvarchar(10) NULL,
+    [MabHP] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_Ka_MazayaDarsad] (
+    [id] int NULL,
+    [NameMazaya] nvarchar(200) NULL,
+    [DateN] nvarchar(10) NULL,
+    [Darsad] decimal(18, 2) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_Ka_MazayaMab] (
+    [id] int NULL,
+    [NameMazaya] nvarchar(200) NULL,
+    [DateN] nvarchar(10) NULL,
+    [MabH] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_Ka_ZaribSal] (
+    [sal] int NULL,
+    [Zarib] numeric(5, 2) NULL,
+    [MabHP] nvarchar(50) NULL,
+    [MabHK] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_kargah] (
+    [code_kargah] nvarchar(50) NULL,
+    [shomare_kargah] nvarchar(50) NULL,
+    [name_kargah] nvarchar(200) NULL,
+    [radif_peyman] nvarchar(50) NULL,
+    [name_karfarma] nvarchar(200) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [nerkhe_hage_bime] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_kargah_show] (
+    [code_kargah] nvarchar(50) NULL,
+    [shomare_kargah] nvarchar(50) NULL,
+    [name_kargah] nvarchar(200) NULL,
+    [geyre_faal] bit NULL,
+    [radif_peyman] nvarchar(50) NULL,
+    [name_karfarma] nvarchar(200) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [nerkhe_hage_bime] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [shomare_shobe] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
+    [name_amalkar] nvarchar(200) NULL,
+    [noe] smallint NULL,
+    [code_estakhdam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
+    [code_estekhdam] nvarchar(50) NULL,
+    [noe_estekhdam] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_keshvar] (
+    [code_keshvar] nvarchar(50) NULL,
+    [name_keshvar] nvarchar(200) NULL,
+    [pish_shomare_keshvar] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_khadamat_darmani] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [code_shenasai] nvarchar(50) NULL,
+    [noe_edare] nvarchar(50) NULL,
+    [mablag_a1] nvarchar(50) NULL,
+    [mablag_a2] nvarchar(50) NULL,
+    [darsad_a1] nvarchar(50) NULL,
+    [darsad_a2] nvarchar(50) NULL,
+    [mablag_b1] nvarchar(50) NULL,
+    [mablag_b2] nvarchar(50) NULL,
+    [darsad_b1] nvarchar(50) NULL,
+    [darsad_b2] nvarchar(50) NULL,
+    [mablag_c1] nvarchar(50) NULL,
+    [mablag_c2] nvarchar(50) NULL,
+    [darsad_c1] nvarchar(50) NULL,
+    [darsad_c2] nvarchar(50) NULL,
+    [mablag_d1] nvarchar(50) NULL,
+    [mablag_d2] nvarchar(50) NULL,
+    [darsad_d1] nvarchar(50) NULL,
+    [darsad_d2] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_khadamat_darmani_show] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [code_shenasai] nvarchar(50) NULL,
+    [noe_edare] nvarchar(50) NULL,
+    [a1] nvarchar(50) NULL,
+    [a2] nvarchar(50) NULL,
+    [b1] nvarchar(50) NULL,
+    [b2] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_kosorat_estekhdam_hesab] (
+    [name_kosorat] nvarchar(200) NULL,
+    [code_estekhdam] int NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_kosorat_estekhdam_show] (
+    [name_kosorat] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mamoriyat] (
+    [id] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_estakhdam] int NULL,
+    [DateH] nvarchar(10) NULL,
+    [DateR] nvarchar(10) NULL,
+    [DateB] nvarchar(10) NULL,
+    [ModateBeytote] int NULL,
+    [ModateBedonBeytote] int NULL,
+    [code_keshvar_Mahahe] nvarchar(50) NULL,
+    [code_ostan_Mahahe] nvarchar(50) NULL,
+    [code_shahr_Mahahe] nvarchar(50) NULL,
+    [Vasile] nvarchar(50) NULL,
+    [HazineSafar] numeric(18, 0) NULL,
+    [MabBaBeytote] numeric(18, 0) NULL,
+    [MabBedonBeytote] numeric(18, 0) NULL,
+    [SandM] int NULL DEFAULT ((0)),
+    [sal_jari] int NULL DEFAULT ((0)),
+    [mah_jari] int NULL DEFAULT ((0)),
+    [SalmaliM] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_M_MamoriyatSandHogog] (
+    [MabBad] numeric(18, 0) NULL,
+    [MabBas] numeric(18, 0) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [noe] smallint NULL,
+    [code_hv] nvarchar(50) NULL,
+    [name_hv] nvarchar(200) NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [DateB] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Eydi] (
+    [KhalasPay] numeric(18, 0) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_p] nvarchar(20) NULL,
+    [Karkard] nvarchar(50) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [Maliayat] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_EydiSarbarg] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [Sabt] bit NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_estakhdam] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Hogog] (
+    [sal_moaser] nvarchar(50) NULL,
+    [mah_moaser] nvarchar(50) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [moavage] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [code_estakhdam] int NULL,
+    [noe] smallint NULL,
+    [Sabt] bit NULL,
+    [magdar] numeric(18, 0) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_gozaresh] (
+    [id] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_Mohasebe] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sal_moaser] int NULL,
+    [mah_moaser] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [moavage] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_sarbarg] (
+    [code_estakhdam] int NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_HogogShowKoliFuShow] (
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_estakhdam] int NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [magdar] numeric(18, 0) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [noe] smallint NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Moavage] (
+    [code_estakhdam] int NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [olaviat] nvarchar(50) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [magdar] numeric(18, 0) NULL DEFAULT ((0)),
+    [noe] smallint NULL DEFAULT ((0)),
+    [sal_moaser] int NULL DEFAULT ((0)),
+    [mah_moaser] int NULL DEFAULT ((0)),
+    [id] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_M_Mohasebe_Moavage_sanad_hoGOg] (
+    [code_estakhdam] nvarchar(50) NULL,
+    [sal_moaser] int NULL,
+    [mah_moaser] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [magdar] numeric(18, 0) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_madrak] (
+    [code_madrak] nvarchar(50) NULL,
+    [name_madrak] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_mahal] (
+    [code_mahal] nvarchar(50) NULL,
+    [name_mahal] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_Mashmol] (
+    [code_estakhdam] int NULL,
+    [code_a] char(10) NULL,
+    [sal_moaser] int NULL,
+    [mah_moaser] int NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_soderEydi] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_Eydi] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_sodermazaya] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_mazaya] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_sodersanavat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_Sanavat] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_karkard] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_kosorat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_kosorat] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_taahodat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_taahodat] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_vam] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_vam] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_mazaya_estekhdam_hesab] (
+    [name_mazaya] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_mazaya_estekhdam_show] (
+    [name_mazaya] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_morakhasi_khososiat_show] (
+    [sale_ejra] nvarchar(50) NULL,
+    [mahe_ejra] nvarchar(50) NULL,
+    [sagfe_m_rooz] nvarchar(50) NULL,
+    [sagfe_m_saat] nvarchar(50) NULL,
+    [sagfe_m_dagige] nvarchar(50) NULL,
+    [moaser_bazkharid] nvarchar(50) NULL,
+    [estegrar] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [adame_sodore_mojavez] nvarchar(50) NULL,
+    [ejaze_pish_estefade] nvarchar(50) NULL,
+    [morakhasi_bedune_hogug] nvarchar(50) NULL,
+    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [zakhire] nvarchar(50) NULL,
+    [zakhire_m_rooz] nvarchar(50) NULL,
+    [zakhire_m_saat] nvarchar(50) NULL,
+    [zakhire_m_dagige] nvarchar(50) NULL,
+    [mande_sabet] int NULL,
+    [mande_rooz] int NULL,
+    [mande_saat] int NULL,
+    [mande_dagige] int NULL,
+    [entegale_kol] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_morakhasi_mojavez_show] (
+    [shomare] int NULL,
+    [Tarikh] nvarchar(10) NULL,
+    [code_p] nvarchar(20) NULL,
+    [name_p] nvarchar(250) NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [start_date] nvarchar(10) NULL,
+    [end_date] nvarchar(10) NULL,
+    [sub_hh] nvarchar(50) NULL,
+    [sub_mm] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [jam_rooz] numeric(18, 0) NULL,
+    [in_date] nvarchar(10) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [start_hh] nvarchar(50) NULL,
+    [start_mm] nvarchar(50) NULL,
+    [end_hh] nvarchar(50) NULL,
+    [end_mm] nvarchar(50) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [mabna] nvarchar(50) NULL,
+    [sagfe_m_rooz] nvarchar(50) NULL,
+    [sagfe_m_saat] nvarchar(50) NULL,
+    [sagfe_m_dagige] nvarchar(50) NULL,
+    [zakhire_m_rooz] nvarchar(50) NULL,
+    [zakhire_m_saat] nvarchar(50) NULL,
+    [zakhire_m_dagige] nvarchar(50) NULL,
+    [code_estakhdam] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_ostan] (
+    [code_keshvar] nvarchar(50) NULL,
+    [code_ostan] nvarchar(50) NULL,
+    [name_ostan] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_pishfarz] (
+    [sal_system] nvarchar(50) NULL,
+    [mah_system] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_poste_sazemani] (
+    [code_post] nvarchar(50) NULL,
+    [name_post] nvarchar(200) NULL,
+    [id_vahed] int NULL,
+    [sharh] nvarchar(500) NULL,
+    [id] int NULL,
+    [ParentId] int NULL,
+    [Sath] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_vahed] nvarchar(200) NULL,
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_poste_sazemani_datagrid_show] (
+    [id] int NULL,
+    [code_post] nvarchar(50) NULL,
+    [name_post] nvarchar(200) NULL,
+    [vahed_sazemani] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_raste] (
+    [code_raste] nvarchar(50) NULL,
+    [name_raste] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_reshte] (
+    [code_reshte] nvarchar(50) NULL,
+    [name_reshte] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sal_mali] (
+    [code] numeric(18, 0) NULL,
+    [name] nvarchar(200) NULL,
+    [shoro] nvarchar(10) NULL,
+    [payan] nvarchar(10) NULL,
+    [code_sale_gabl] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sale_mali_show] (
+    [name] nvarchar(200) NULL,
+    [shoro] nvarchar(10) NULL,
+    [payan] nvarchar(10) NULL,
+    [code_sale_gabl] nvarchar(50) NULL,
+    [name_sale_gabl] nvarchar(200) NULL,
+    [code] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_SanadPardakhtMaliyat] (
+    [id] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Date] char(10) NULL,
+    [sal] int NULL,
+    [mah] int NULL,
+    [Nahvepardakht] nvarchar(50) NULL,
+    [gMaliyatPay] nvarchar(50) NULL,
+    [kMaliyatPay] nvarchar(50) NULL,
+    [mMaliyatPay] nvarchar(50) NULL,
+    [tMaliyatPay] nvarchar(50) NULL,
+    [t2MaliyatPay] nvarchar(50) NULL,
+    [gvMaliyatPay] nvarchar(50) NULL,
+    [zvMaliyatPay] nvarchar(50) NULL,
+    [gBedjareme] nvarchar(50) NULL,
+    [kBedjareme] nvarchar(50) NULL,
+    [mBedjareme] nvarchar(50) NULL,
+    [tBedjareme] nvarchar(50) NULL,
+    [t2Bedjareme] nvarchar(50) NULL,
+    [gvBedjareme] nvarchar(50) NULL,
+    [zvBedjareme] nvarchar(50) NULL,
+    [gMahalPay] nvarchar(50) NULL,
+    [kMahalPay] nvarchar(50) NULL,
+    [mMahalPay] nvarchar(50) NULL,
+    [tMahalPay] nvarchar(50) NULL,
+    [t2MahalPay] nvarchar(50) NULL,
+    [gvMahalPay] nvarchar(50) NULL,
+    [zvMahalPay] nvarchar(50) NULL,
+    [ShomarChek] nvarchar(50) NULL,
+    [datechek] nvarchar(10) NULL,
+    [Shomarehesab] nvarchar(50) NULL,
+    [NameShobe] nvarchar(200) NULL,
+    [Bank] nvarchar(50) NULL,
+    [darvach] nvarchar(150) NULL,
+    [MabMaliyat] nvarchar(50) NULL,
+    [Mab197] numeric(18, 0) NULL,
+    [Mab199] numeric(18, 0) NULL,
+    [MabBad] numeric(18, 0) NULL,
+    [IdSanad] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sanavat_estekhdam_hesab] (
+    [name_Sanavat] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sazeman] (
+    [code_sazeman] nvarchar(50) NULL,
+    [name_sazeman] nvarchar(200) NULL,
+    [code_shobe] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [geyre_faal] bit NULL,
+    [noe] smallint NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Shomarehesab] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sazeman_show] (
+    [name_sazeman] nvarchar(200) NULL,
+    [noe] smallint NULL,
+    [geyre_faal] bit NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_sazeman] nvarchar(50) NULL,
+    [Shomarehesab] nvarchar(50) NULL,
+    [code_shobe] nvarchar(50) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [shomare_shobe] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_setSabt] (
+    [code_estekhdam] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [form_name] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_setsabt_morakhasi_avaldore] (
+    [salmali] int NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [estegrar] nvarchar(50) NULL,
+    [code_sale_gabl] nvarchar(50) NULL,
+    [morakhasiha] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_shahr] (
+    [code_keshvar] int NULL,
+    [code_ostan] int NULL,
+    [code_shahr] int NULL,
+    [name_shahr] nvarchar(200) NULL,
+    [pish_shomare_shahr] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [Masafat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_shahr_show] (
+    [name_shahr] nvarchar(200) NULL,
+    [code_keshvar] nvarchar(50) NULL,
+    [code_ostan] nvarchar(50) NULL,
+    [code_shahr] nvarchar(50) NULL,
+    [name_ostan] nvarchar(200) NULL,
+    [name_keshvar] nvarchar(200) NULL,
+    [pish_shomare_shahr] nvarchar(50) NULL,
+    [Masafat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_shobe] (
+    [code_shobe] nvarchar(50) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [code_egtesadi] int NULL,
+    [shomare_sabt] int NULL,
+    [Address] nvarchar(500) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [Sabt] bit NULL,
+    [shomare_shobe] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeSazman] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [CodeMarhale] nvarchar(50) NULL,
+    [code_t2hp] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_shobe_show] (
+    [code_h] char(20) NULL,
+    [name_shobe] nvarchar(200) NULL,
+    [code_egtesadi] nvarchar(50) NULL,
+    [shomare_sabt] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [shomare_shobe] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_t2] int NULL,
+    [CodeSazman] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_shobe] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_shogl] (
+    [code_shogl] nvarchar(50) NULL,
+    [name_shogl] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_taahodat_estekhdam_hesab] (
+    [name_taahodat] nvarchar(150) NULL,
+    [code_estekhdam] int NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
+    [name_taahodat] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_tagvim_datagrid] (
+    [salmali] int NULL,
+    [code_estekhdam] int NULL,
+    [mah] int NULL,
+    [rooz] numeric(18, 0) NULL,
+    [saat] numeric(18, 0) NULL,
+    [dagige] numeric(18, 0) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [tatilat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_tagvim_rooz] (
+    [date_rooz] nvarchar(10) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [name_tatili] nvarchar(200) NULL,
+    [salmali] int NULL,
+    [mah] int NULL,
+    [rooz] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_tamin_ejtemai] (
+    [tarikh_ejra] nvarchar(10) NULL,
+    [hadagal_hogug] nvarchar(50) NULL,
+    [hadaksar_hogug] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_tatili] (
+    [code_tatili] nvarchar(50) NULL,
+    [name_tatili] nvarchar(200) NULL,
+    [ezafe_be_karkard] nvarchar(50) NULL,
+    [Sabt] bit NULL,
+    [flag] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_vahed_sazemani] (
+    [id] int NULL,
+    [nod_name] nvarchar(200) NULL,
+    [ParentId] int NULL,
+    [Sath] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [flag] bit NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[p_vam_estekhdam_hesab] (
+    [name_vam] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[P_zamayem] (
+    [code_p] nvarchar(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pardakht1] (
+    [salmali] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [Date] char(10) NULL,
+    [code_k_d] nvarchar(50) NULL,
+    [code_m_d] nvarchar(50) NULL,
+    [code_k_p] nvarchar(50) NULL,
+    [code_m_p] nvarchar(50) NULL,
+    [vaghe_nagde] int NULL,
+    [chek_shercat] nvarchar(50) NULL,
+    [chek_moshtary] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_f_kh] nvarchar(50) NULL,
+    [code_f_b_fo] nvarchar(50) NULL,
+    [sum] nvarchar(50) NULL,
+    [sum_ch_sh] nvarchar(50) NULL,
+    [sum_ch_mo] nvarchar(50) NULL,
+    [falag] char(1) NULL,
+    [Sanad] nchar(10) NULL,
+    [code_d] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_gv_daramad] int NULL DEFAULT ((0)),
+    [shomarePlak] nvarchar(50) NULL,
+    [date_fish1] nvarchar(10) NULL,
+    [sh_phish2] nvarchar(50) NULL,
+    [date_fish2] nvarchar(10) NULL,
+    [sh_phish3] nvarchar(50) NULL,
+    [date_fish3] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_nagd] int NULL DEFAULT ((0)),
+    [code_dar] nvarchar(50) NULL,
+    [code_pay] nvarchar(50) NULL,
+    [vagh] nvarchar(50) NULL,
+    [sh_fish] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pardakht1_show] (
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sanad] nchar(10) NULL,
+    [falag] char(1) NULL,
+    [nagde] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_h_daryaftkonande] nvarchar(50) NULL,
+    [name_daryaftkonande] nvarchar(200) NULL,
+    [code_h_zv_daryaftkonande] nvarchar(50) NULL,
+    [name_zv_daryaftkonande] nvarchar(200) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_h_daramad] nvarchar(50) NULL,
+    [name_daramad] nvarchar(200) NULL,
+    [code_h_zv_daramad] nvarchar(50) NULL,
+    [name_zv_daramad] nvarchar(200) NULL,
+    [mablag_nagd] nvarchar(50) NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [shomare_parvand1] nvarchar(50) NULL,
+    [shomarePlak] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [kolbadahi] nvarchar(50) NULL,
+    [tasgit] nvarchar(50) NULL,
+    [sh_phish1] nvarchar(50) NULL,
+    [date_fish1] nvarchar(10) NULL,
+    [sh_phish2] nvarchar(50) NULL,
+    [date_fish2] nvarchar(10) NULL,
+    [sh_phish3] nvarchar(50) NULL,
+    [date_fish3] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL,
+    [code_d] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pardakht2] (
+    [salmali] int NULL,
+    [code_d] int NULL DEFAULT ((0)),
+    [r] int NULL,
+    [shomare_parvand] nvarchar(50) NULL,
+    [code_g_h_a] int NULL DEFAULT ((0)),
+    [code_k_h_a] nvarchar(50) NULL,
+    [code_m_h_a] nvarchar(50) NULL,
+    [code_t_h_a] nvarchar(50) NULL,
+    [code_t2_h_a] nvarchar(50) NULL,
+    [code_gv_h_a] nvarchar(50) NULL,
+    [code_zv_h_a] nvarchar(50) NULL,
+    [code_g_t_a] int NULL DEFAULT ((0)),
+    [code_k_t_a] nvarchar(50) NULL,
+    [code_m_t_a] nvarchar(50) NULL,
+    [code_t_t_a] nvarchar(50) NULL,
+    [code_t2_t_a] nvarchar(50) NULL,
+    [code_gv_t_a] nvarchar(50) NULL,
+    [code_zv_t_a] nvarchar(50) NULL,
+    [code_m1_t_a] nvarchar(50) NULL,
+    [code_m2_t_a] nvarchar(50) NULL,
+    [code_m3_t_a] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
+    [code_bank_shobe] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [noe_chek] nvarchar(50) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [code_g_bank] nvarchar(50) NULL,
+    [code_k_bank] nvarchar(50) NULL,
+    [code_m_bank] nvarchar(50) NULL,
+    [code_t_bank] nvarchar(50) NULL,
+    [code_t2_bank] nvarchar(50) NULL,
+    [salmali_aval] nvarchar(50) NULL,
+    [saheb_chek] nvarchar(50) NULL,
+    [IdNagde] int NULL DEFAULT ((0)),
+    [date_daryaft] nvarchar(10) NULL,
+    [SharhChek] nvarchar(500) NULL,
+    [m1] int NULL DEFAULT ((0)),
+    [m2] int NULL DEFAULT ((0)),
+    [m3] int NULL DEFAULT ((0)),
+    [code_m1_h_a] nvarchar(50) NULL,
+    [code_m2_h_a] nvarchar(50) NULL,
+    [code_m3_h_a] nvarchar(50) NULL,
+    [code_m1_daramad] nvarchar(50) NULL,
+    [code_m2_daramad] nvarchar(50) NULL,
+    [code_m3_daramad] nvarchar(50) NULL,
+    [darvach] nvarchar(150) NULL,
+    [vaziatghabl] nvarchar(50) NULL,
+    [mab_chek] numeric(18, 0) NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[pardakht2tarikhtagir] (
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r_d] nvarchar(50) NULL,
+    [r] int NULL,
+    [datetagir] nvarchar(10) NULL,
+    [datetavafogi] nvarchar(10) NULL,
+    [tozihat] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[pardakht3] (
+    [salmali] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [r] int NULL,
+    [mab_chek] numeric(18, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [date_daryaft] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_pay] nvarchar(50) NULL,
+    [name_pay] nvarchar(200) NULL,
+    [daryaft] nvarchar(50) NULL,
+    [sanad_daryaft] nvarchar(50) NULL,
+    [entakhab] bit NULL DEFAULT ((0)),
+    [code_chek] nvarchar(50) NULL,
+    [code_daryaft] nvarchar(50) NULL,
+    [name_daryaft] nvarchar(200) NULL,
+    [code_d] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_nagd] int NULL DEFAULT ((0)),
+    [sh_phish] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [babat] nvarchar(50) NULL,
+    [id] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[pardakht_daramad] (
+    [id] int NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_m1_daramad] nvarchar(50) NULL,
+    [code_m2_daramad] nvarchar(50) NULL,
+    [code_m3_daramad] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pardakht_daramad_max] (
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [code_m1_daramad] nvarchar(50) NULL,
+    [code_m2_daramad] nvarchar(50) NULL,
+    [code_m3_daramad] nvarchar(50) NULL,
+    [code_h_daramd] nvarchar(50) NULL,
+    [name_h_daramad] nvarchar(200) NULL,
+    [CodeVabaste] nvarchar(50) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pardakht_show] (
+    [code_g_h_a] int NULL,
+    [code_k_h_a] nvarchar(50) NULL,
+    [code_m_h_a] nvarchar(50) NULL,
+    [code_t_h_a] nvarchar(50) NULL,
+    [code_t2_h_a] nvarchar(50) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_d] int NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [code_g_daramad_r] int NULL,
+    [code_g_t_a] int NULL,
+    [noe_chek] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[PardakhtAmaliyat1] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [vosol] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_s] int NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[PardakhtAmaliyat2] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id_chek] int NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [entakhab] nvarchar(50) NULL,
+    [vaziatgabli] nvarchar(50) NULL,
+    [vaziatgabliF] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[PardakhtAmaliyat_show] (
+    [mablag_chek] numeric(15, 0) NULL,
+    [code] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[pish_farz] (
+    [salmali] int NULL,
+    [r] int NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_h] char(20) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [code1] int NULL DEFAULT ((0)),
+    [code2] nvarchar(50) NULL,
+    [code3] int NULL DEFAULT ((0)),
+    [code4] int NULL DEFAULT ((0)),
+    [code5] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[sal_mali] (
+    [code] numeric(18, 0) NULL,
+    [name] nvarchar(200) NULL,
+    [shoro] nvarchar(10) NULL,
+    [payan] nvarchar(10) NULL,
+    [name_sal_gabl] nvarchar(200) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [TabileArgamBeMelion] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[samat] (
+    [name1] nvarchar(200) NULL,
+    [name2] nvarchar(200) NULL,
+    [name3] nvarchar(200) NULL,
+    [name4] nvarchar(200) NULL,
+    [samat1] nvarchar(50) NULL,
+    [samat2] nvarchar(50) NULL,
+    [samat3] nvarchar(50) NULL,
+    [samat4] nvarchar(50) NULL,
+    [tayid_karbar] bit NULL,
+    [tayid_poshtiban] bit NULL,
+    [kontrol_boje] int NULL,
+    [kotrol_sh_chek] bit NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [kotrol_sh_fish] nvarchar(50) NULL,
+    [chap] int NULL,
+    [new_sanad] bit NULL,
+    [h_v] bit NULL,
+    [h_m] bit NULL,
+    [h_p] bit NULL,
+    [h_b] bit NULL,
+    [h_ch] bit NULL,
+    [h_c] int NULL,
+    [form_main] int NULL DEFAULT ((0)),
+    [tadad_chap_barge_chek] bit NULL DEFAULT ((0)),
+    [AmzakonandeDafater] bit NULL DEFAULT ((0)),
+    [AmzakonandeTaraz] bit NULL DEFAULT ((0)),
+    [AmzakonandeDaryaft] bit NULL DEFAULT ((0)),
+    [AmzakonandePardakht] bit NULL DEFAULT ((0)),
+    [EmzaSanad] bit NULL DEFAULT ((0)),
+    [SheklChapDaryaft] int NULL DEFAULT ((0)),
+    [SheklChapListbank] int NULL DEFAULT ((0)),
+    [TakrarArtiklSanad] bit NULL DEFAULT ((0)),
+    [KontrolSabtDaramadha] bit NULL DEFAULT ((0)),
+    [CopySharhKoli] bit NULL DEFAULT ((0)),
+    [CopyNameHesab] bit NULL DEFAULT ((0)),
+    [sarrasid_chek_daryafti] int NULL DEFAULT ((0)),
+    [NoeChepSanad] int NULL DEFAULT ((0)),
+    [FormatSanadhazine] int NULL DEFAULT ((0)),
+    [ControlDateSanad] bit NULL DEFAULT ((0)),
+    [sabtdaramad] int NULL DEFAULT ((0)),
+    [FormaResidChek] int NULL DEFAULT ((0)),
+    [ChapDarvaghSanadHazine] bit NULL DEFAULT ((0)),
+    [NomayeshSotonNameHesabDarSanad] bit NULL DEFAULT ((0)),
+    [CopySharhAsRadifGabl] bit NULL DEFAULT ((0)),
+    [PakupVaSanad] bit NULL DEFAULT ((0)),
+    [NEShSo] int NULL DEFAULT ((0)),
+    [NoeChapFish] int NULL DEFAULT ((0)),
+    [SortListBank] int NULL DEFAULT ((0)),
+    [BabatDastorpardakht] int NULL DEFAULT ((0)),
+    [formatjadisabtbodjeOmrani] bit NULL DEFAULT ((0)),
+    [formatgabzanbar] int NULL DEFAULT ((0)),
+    [formatsoratmajles] int NULL DEFAULT ((0)),
+    [formatDarkhastKharid] int NULL DEFAULT ((0)),
+    [copysharhkoliSoratrize] bit NULL DEFAULT ((0)),
+    [NoeTayedChek] int NULL DEFAULT ((0)),
+    [NMVariz] nvarchar(50) NULL,
+    [SabtSanadN] int NULL DEFAULT ((0)),
+    [copyradifchek] bit NULL DEFAULT ((0)),
+    [AdamSabtSanadBaKhali] int NULL DEFAULT ((0)),
+    [SabtTDAsnadV] int NULL DEFAULT ((0)),
+    [AdamSabtBank] int NULL DEFAULT ((0)),
+    [SabtDateMSoratriz] int NULL DEFAULT ((0)),
+    [SabtSortAglam] int NULL DEFAULT ((0)),
+    [MazadInBodje] int NULL DEFAULT ((0)),
+    [MazadInBodjeM] int NULL DEFAULT ((0)),
+    [NoeDarvaghChek] int NULL DEFAULT ((0)),
+    [showMarkazHazineh] int NULL DEFAULT ((0)),
+    [ChekBNekolShodeh] int NULL DEFAULT ((0)),
+    [copysharhsorat] int NULL DEFAULT ((0)),
+    [NomayeshShomareSanadDarChap] bit NULL DEFAULT ((0)),
+    [PishnahadDarvagh] bit NULL DEFAULT ((0)),
+    [copynamekaladasharh] nvarchar(500) NULL,
+    [formatDarkhastSanad] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad1] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [date_s] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [taraz] bit NULL,
+    [sabt_m] bit NULL DEFAULT ((0)),
+    [sabt_g] bit NULL DEFAULT ((0)),
+    [sum_bad] numeric(18, 0) NULL DEFAULT ((0)),
+    [sum_bas] numeric(18, 0) NULL DEFAULT ((0)),
+    [ekhtalaf] numeric(18, 0) NULL DEFAULT ((0)),
+    [id] int NULL DEFAULT ((0)),
+    [noe] smallint NULL DEFAULT ((0)),
+    [code_sal] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Code_SSazman] int NULL DEFAULT ((0)),
+    [ErsalFensaro] int NULL DEFAULT ((0)),
+    [EditeSanad] int NULL DEFAULT ((0)),
+    [Code_sAsli] nvarchar(50) NULL,
+    [Ersal] bit NULL DEFAULT ((0)),
+    [Date] char(10) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [sabt_gati] bit NULL DEFAULT ((0)),
+    [sal] int NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [Atf] nvarchar(50) NULL,
+    [barasi] int NULL DEFAULT ((0)),
+    [tayid] int NULL DEFAULT ((0)),
+    [bad] int NULL DEFAULT ((0)),
+    [bas] int NULL DEFAULT ((0)),
+    [ekhtlaf] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Sanad1Del] (
+    [noe] smallint NULL,
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [Atf] nvarchar(50) NULL,
+    [date_s] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [taraz] bit NULL,
+    [sabt_m] bit NULL,
+    [sabt_g] bit NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Ersal] bit NULL DEFAULT ((0)),
+    [DelTime] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad1delete] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_s] int NULL,
+    [salmali] int NULL,
+    [Code_SSazman] nvarchar(50) NULL,
+    [Ersal] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad2] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [code_h] nvarchar(50) NULL,
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_mh] int NULL DEFAULT ((0)),
+    [sharh_articl] nvarchar(500) NULL,
+    [mab_bad] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_bas] numeric(18, 0) NULL DEFAULT ((0)),
+    [code_h_m] nvarchar(50) NULL,
+    [name_h_m] nvarchar(200) NULL,
+    [sh_atf] int NULL DEFAULT ((0)),
+    [noe_atf] nvarchar(50) NULL,
+    [shomare] numeric(18, 0) NULL DEFAULT ((0)),
+    [dae_ch] nvarchar(50) NULL,
+    [code_hd] nvarchar(50) NULL,
+    [code_gd] int NULL DEFAULT ((0)),
+    [code_kd] int NULL DEFAULT ((0)),
+    [code_md] int NULL DEFAULT ((0)),
+    [code_td] int NULL DEFAULT ((0)),
+    [vagh] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [chek] bit NULL DEFAULT ((0)),
+    [sh_fish] nvarchar(50) NULL,
+    [code_t2d] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_goroh_d] int NULL DEFAULT ((0)),
+    [code_zirgoroh_d] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [code_m1d] nvarchar(50) NULL,
+    [code_m2d] nvarchar(50) NULL,
+    [code_m3d] nvarchar(50) NULL,
+    [Telephone] nvarchar(50) NULL,
+    [adres] nvarchar(500) NULL,
+    [ShomareSheba] nvarchar(50) NULL,
+    [Nazadebank] nvarchar(50) NULL,
+    [code_hasab] int NULL DEFAULT ((0)),
+    [code] numeric(18, 0) NULL DEFAULT ((0)),
+    [code2] int NULL DEFAULT ((0)),
+    [sharh_artical] nvarchar(500) NULL,
+    [mablag_bad] numeric(18, 0) NULL DEFAULT ((0)),
+    [mablag_bas] numeric(18, 0) NULL DEFAULT ((0)),
+    [code_chek] nvarchar(50) NULL,
+    [Ersal] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoePay] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Sanad2Del] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [code_h] char(20) NULL,
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_mh] int NULL DEFAULT ((0)),
+    [sharh_articl] nvarchar(500) NULL,
+    [mab_bad] numeric(15, 2) NULL,
+    [mab_bas] numeric(18, 0) NULL,
+    [code_h_m] char(20) NULL,
+    [shomare] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sh_fish] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [noe_atf] nvarchar(50) NULL,
+    [name_h_m] char(100) NULL,
+    [shomare_hesab] nvarchar(50) NULL,
+    [chek] bit NULL DEFAULT ((0)),
+    [dae_ch] char(10) NULL,
+    [vagh] nvarchar(50) NULL,
+    [Ersal] bit NULL DEFAULT ((0)),
+    [sh_atf] int NULL DEFAULT ((0)),
+    [DelTime] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Sanad2Delmarkazhazine] (
+    [code_s] int NULL,
+    [salmali] int NULL,
+    [code_goroh] int NULL,
+    [code_zirgoroh] int NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [Mab] numeric(18, 0) NULL,
+    [r] int NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad2markazhazine] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_goroh] int NULL,
+    [code_zirgoroh] int NULL,
+    [Mab] numeric(18, 0) NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad2show] (
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_goroh] int NULL,
+    [code_zirgoroh] int NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [code_h] char(20) NULL,
+    [r] int NULL,
+    [sharh_articl] nvarchar(500) NULL,
+    [mab_bad] numeric(15, 2) NULL,
+    [mab_bas] numeric(18, 0) NULL,
+    [chek] bit NULL,
+    [shomare] int NULL,
+    [sh_fish] nvarchar(50) NULL,
+    [code_s] int NULL,
+    [code_b] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_a] char(10) NULL,
+    [code_mh] int NULL,
+    [noe_atf] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanadmadarekpayvast] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [name_t2] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(200) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h] nvarchar(50) NULL,
+    [name_h] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [name_g] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
+    [salmali] int NULL,
+    [name_g] nvarchar(200) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_m] nvarchar(200) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab_vabaste] (
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [code_zirgroh] int NULL,
+    [code_groh] int NULL,
+    [code_t2] int NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_a] char(10) NULL,
+    [salmali] int NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_hv] nvarchar(50) NULL,
+    [name_hv] nvarchar(200) NULL,
+    [name_g] nvarchar(200) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL,
+    [name_groh] nvarchar(200) NULL,
+    [name_zirgroh] nvarchar(200) NULL,
+    [code_h] char(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shahr_maliat] (
+    [name_ostan] nvarchar(200) NULL,
+    [name_shahr] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shahrastan] (
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [name_sh] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sharcat] (
+    [name] nvarchar(200) NULL,
+    [astan] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [sharhrastan] nvarchar(500) NULL,
+    [Bakhsh] nvarchar(50) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [arm] image NULL,
+    [code_egtesadi] nvarchar(50) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [sal] varbinary(max) NULL,
+    [count] varbinary(max) NULL,
+    [countd] varbinary(max) NULL,
+    [GT] varbinary(max) NULL,
+    [DT] varbinary(max) NULL,
+    [id] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[sharh] (
+    [salmali] int NULL,
+    [code_sh] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sha] nvarchar(50) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shobe] (
+    [fax] nvarchar(50) NULL,
+    [code_b] char(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sha] nvarchar(50) NULL,
+    [code_b1] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [En] int NULL,
+    [code_sh] char(10) NULL,
+    [code] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shobe_show] (
+    [code] numeric(18, 0) NULL,
+    [code_b] char(10) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_a] char(10) NULL,
+    [code_sha] nvarchar(50) NULL,
+    [code_ba] nvarchar(50) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_b] nvarchar(200) NULL,
+    [name] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sod] (
+    [r] int NULL,
+    [code_h] char(20) NULL,
+    [name] nvarchar(200) NULL,
+    [bad1] nvarchar(50) NULL,
+    [bas1] nvarchar(50) NULL,
+    [bad2] nvarchar(50) NULL,
+    [bas2] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Soft_Version] (
+    [Version] nvarchar(50) NULL,
+    [DateH] nvarchar(10) NULL,
+    [EditeBodje] int NULL DEFAULT ((0)),
+    [EditeBodje1401] int NULL DEFAULT ((0)),
+    [DateDarGozaresh] int NULL DEFAULT ((0)),
+    [ostan_phishfarz] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[SoratAglam1] (
+    [arzieshafodeh] bit NULL,
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [date_s] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_h] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [id_moshtari] numeric(18, 0) NULL,
+    [noe_kala] nvarchar(255) NULL,
+    [noe_moamele] nvarchar(255) NULL,
+    [nam_moshtari] nvarchar(255) NULL,
+    [gv] int NULL,
+    [zv] int NULL,
+    [mv1] int NULL,
+    [mv2] int NULL,
+    [mv3] int NULL,
+    [IdSanad] int NULL DEFAULT ((0)),
+    [id] nvarchar(50) NULL,
+    [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
+    [shomare] numeric(18, 0) NULL DEFAULT ((0)),
+    [RSanad] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[SoratAglam2] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [code_h] nvarchar(50) NULL,
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_mh] nvarchar(50) NULL,
+    [sharh_articl] nvarchar(500) NULL,
+    [mab_bad] numeric(18, 0) NULL,
+    [code_h_m] nvarchar(50) NULL,
+    [name_h_m] nvarchar(200) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [tadad] numeric(18, 0) NULL DEFAULT ((0)),
+    [NameKala] nvarchar(200) NULL,
+    [VahedKala] nvarchar(50) NULL,
+    [code_hP] nvarchar(50) NULL,
+    [code_gP] int NULL DEFAULT ((0)),
+    [code_kP] int NULL DEFAULT ((0)),
+    [code_mP] int NULL DEFAULT ((0)),
+    [code_tP] int NULL DEFAULT ((0)),
+    [code_t2P] int NULL DEFAULT ((0)),
+    [date_s] nvarchar(10) NULL,
+    [gv] int NULL DEFAULT ((0)),
+    [zv] int NULL DEFAULT ((0)),
+    [mv1] int NULL DEFAULT ((0)),
+    [mv2] int NULL DEFAULT ((0)),
+    [mv3] int NULL DEFAULT ((0)),
+    [id_moshtari] numeric(18, 0) NULL DEFAULT ((0)),
+    [Takhfif] numeric(15, 2) NULL DEFAULT ((0)),
+    [code_ssanad] int NULL DEFAULT ((0)),
+    [Entekhab] bit NULL DEFAULT ((0)),
+    [mab_khales] numeric(15, 2) NULL DEFAULT ((0)),
+    [mab_arzesh] numeric(15, 2) NULL DEFAULT ((0)),
+    [mab_pardakht] numeric(15, 2) NULL DEFAULT ((0)),
+    [noe_kala] nvarchar(255) NULL,
+    [noe_moamele] nvarchar(255) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [RSanad] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[soratVazyat1] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_s] int NULL,
+    [date_s] char(10) NULL,
+    [IdSanad] int NULL,
+    [RSanad] int NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_h] char(20) NULL,
+    [noe_kala] nvarchar(255) NULL,
+    [noe_moamele] nvarchar(255) NULL,
+    [mab_peyman] int NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[soratVazyat2] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [code_h] char(20) NULL,
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_mh] int NULL DEFAULT ((0)),
+    [sharh_articl] nvarchar(500) NULL,
+    [mab_bad] numeric(15, 2) NULL,
+    [code_h_m] char(20) NULL,
+    [name_h_m] char(100) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [tadad] float NULL DEFAULT ((0)),
+    [NameKala] nvarchar(max) NULL,
+    [VahedKala] nvarchar(200) NULL,
+    [code_hP] nvarchar(50) NULL,
+    [code_gP] int NULL DEFAULT ((0)),
+    [code_kP] int NULL DEFAULT ((0)),
+    [code_mP] int NULL DEFAULT ((0)),
+    [code_tP] int NULL DEFAULT ((0)),
+    [code_t2P] int NULL DEFAULT ((0)),
+    [date_s] char(10) NULL,
+    [Entekhab] bit NULL DEFAULT ((0)),
+    [RSanad] int NULL DEFAULT ((0)),
+    [code_ssanad] int NULL DEFAULT ((0)),
+    [mab_bes] numeric(18, 0) NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[Table_Amalkard] (
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Arse] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeZaribHa] nvarchar(50) NULL,
+    [DateEjra] nvarchar(10) NULL,
+    [DateEtebar] nvarchar(10) NULL,
+    [flag] bit NULL DEFAULT ((0)),
+    [DateSodur] nvarchar(10) NULL,
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Khosusiat] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Arse_Daftarche] (
+    [CodeArzesh] bigint NULL,
+    [CodeZirBlok] nvarchar(50) NULL,
+    [CodeBlok] nvarchar(50) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Mablagh] numeric(18, 0) NULL,
+    [flag] bit NULL,
+    [sharh] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Arse_Darsad] (
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [Khosusiat] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Arse_Darsad_Zarib] (
+    [Azmetrajh] nvarchar(50) NULL,
+    [Tametrajh] nvarchar(50) NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [sharh] nvarchar(500) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeList] nvarchar(50) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Ayan] (
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [DateSodur] nvarchar(10) NULL,
+    [DateEjra] nvarchar(10) NULL,
+    [DateEtebar] nvarchar(10) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [Khosusiat] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Am_Ayan_Daftarche] (
+    [CodeArzesh] bigint NULL,
+    [NoeSakhteman] bigint NULL,
+    [Mablagh] numeric(18, 0) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Avaledore] (
+    [name] nvarchar(200) NULL,
+    [LastName] int NULL,
+    [Avarez] smallint NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL,
+    [SharheDarftar4] nvarchar(500) NULL,
+    [Talab] numeric(18, 0) NULL,
+    [DateDaryaft] nvarchar(10) NULL,
+    [ShomareFish] nvarchar(50) NULL,
+    [SharheDarftar1] nvarchar(500) NULL,
+    [DateKolli] nvarchar(10) NULL,
+    [SharheDarftar2] nvarchar(500) NULL,
+    [Bedehi] numeric(18, 0) NULL,
+    [SharheDarftar3] nvarchar(500) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Blok] (
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Shomal] nvarchar(50) NULL,
+    [Jonub] nvarchar(50) NULL,
+    [Sharg] nvarchar(50) NULL,
+    [Gharb] nvarchar(50) NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_M_Avarez] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [NoeMablagh] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [IdHesab] int NULL,
+    [flag] bit NULL,
+    [Khosusiat] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_M_Avarez_Formul] (
+    [CodeAvarezNahve] nvarchar(50) NULL,
+    [CodeAvarez] nvarchar(50) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [FormulEn] nvarchar(max) NULL,
+    [flag] bit NULL,
+    [FormulFa] nvarchar(max) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_M_Avarez_nahvemohasebe] (
+    [DateSodur] nvarchar(10) NULL,
+    [DateEjra] nvarchar(10) NULL,
+    [DateEtebar] nvarchar(10) NULL,
+    [MabnayeMohasebe] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeAvarez] nvarchar(50) NULL,
+    [id] int NULL,
+    [sharh] nvarchar(500) NULL,
+    [Mablagh] numeric(18, 0) NULL,
+    [UsingInMohasebe] int NULL,
+    [Khosusiat] int NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Mohasebe] (
+    [DateMohasebe] nvarchar(10) NULL,
+    [AzDate] nvarchar(10) NULL,
+    [TaDate] nvarchar(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL,
+    [IdAvarez] numeric(18, 0) NULL,
+    [flag] bit NULL,
+    [Mohlat] nvarchar(50) NULL,
+    [Message] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
+    [MablaghAvarez] numeric(18, 0) NULL,
+    [Moavaghe] nvarchar(50) NULL,
+    [Takhfif] numeric(15, 2) NULL,
+    [BedehiGabli] numeric(18, 0) NULL,
+    [TalabGabli] numeric(18, 0) NULL,
+    [IdAfrad] int NULL,
+    [IdKanevar] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [IdMohasebe] int NULL,
+    [id] int NULL,
+    [CodeAmOm] nvarchar(50) NULL,
+    [CodeAmKh] nvarchar(50) NULL,
+    [CodeZamin] int NULL,
+    [flag] bit NULL,
+    [IdGabz] int NULL,
+    [SharheDaftarAvarez] nvarchar(500) NULL,
+    [Address] nvarchar(500) NULL,
+    [DateDaryaft] nvarchar(10) NULL,
+    [FishDaryaft] nvarchar(50) NULL,
+    [SharheDaftareDaryaft] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_ZirBlok] (
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Gheyrefaal] int NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeBoluk] nvarchar(50) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_Avarez_AmelName] (
+    [CodeForm] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_Avarez_FormName] (
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_EP_Tarif] (
+    [id] int NULL,
+    [FormName] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [flag] bit NULL,
+    [Gheyrefaal] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Adavat] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [noe] smallint NULL,
+    [flag] bit NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [shomare] int NULL,
+    [DateSakht] nvarchar(10) NULL,
+    [name] nvarchar(200) NULL,
+    [Sukht] nvarchar(50) NULL,
+    [LastName] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Amaken_Kh] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [LastNameMalekM] nvarchar(200) NULL,
+    [NameMalekM] nvarchar(200) NULL,
+    [MasahatAyanZ] nvarchar(50) NULL,
+    [LastNameMalek] nvarchar(200) NULL,
+    [flag] bit NULL,
+    [NoeZamin] nvarchar(50) NULL,
+    [NoeSakhteman] bigint NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Amaken_Om] (
+    [LastNameMalek] nvarchar(200) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [LastNameMasul] nvarchar(200) NULL,
+    [NameMasul] nvarchar(200) NULL,
+    [MasahatArseZ] nvarchar(50) NULL,
+    [MasahatAyanZ] nvarchar(50) NULL,
+    [parvaneDarad] int NULL,
+    [flag] bit NULL,
+    [NoeZamin] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Khanevar] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Saken] nvarchar(50) NULL,
+    [Phone] nvarchar(50) NULL,
+    [Khiaban] nvarchar(50) NULL,
+    [Kuche] nvarchar(50) NULL,
+    [Pelak] nvarchar(50) NULL,
+    [CodePosti] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Khanevar_Afrad] (
+    [id] int NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [CodeKhanevar] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateTavallod] nvarchar(10) NULL,
+    [Mobile] nvarchar(50) NULL,
+    [Nesbat] nvarchar(50) NULL,
+    [ShShenasname] nvarchar(200) NULL,
+    [Tahsilat] nvarchar(50) NULL,
+    [Jensiat] nvarchar(50) NULL,
+    [SerialShenasname] nvarchar(200) NULL,
+    [Reshteyetahsili] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [NamePedar] nvarchar(200) NULL,
+    [Shoghl] nvarchar(50) NULL,
+    [LastName] nvarchar(200) NULL,
+    [NameMadar] nvarchar(200) NULL,
+    [VaziatTahol] nvarchar(50) NULL,
+    [Fot] int NULL,
+    [DateFot] nvarchar(10) NULL,
+    [Sarparast] int NULL,
+    [NameKol] nvarchar(200) NULL,
+    [flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Parvane] (
+    [NoeSenf] nvarchar(50) NULL,
+    [LastName] nvarchar(200) NULL,
+    [name] nvarchar(200) NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [flag] bit NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [ShomareParvane] nvarchar(50) NULL,
+    [Date] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zamin] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Masahat] decimal(18, 2) NULL,
+    [Address] nvarchar(500) NULL,
+    [Shomal] nvarchar(50) NULL,
+    [Jonub] nvarchar(50) NULL,
+    [Sharg] nvarchar(50) NULL,
+    [Gharb] nvarchar(50) NULL,
+    [NoeZamin] nvarchar(50) NULL,
+    [Karbari] smallint NULL,
+    [Chah] int NULL,
+    [Sanad] nchar(10) NULL,
+    [flag] bit NULL,
+    [name] nvarchar(200) NULL,
+    [LastName] nvarchar(200) NULL,
+    [CodeBoluk] nvarchar(50) NULL,
+    [CodeZirBoluk] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zamin_Chah] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [CodeZamin] nvarchar(50) NULL,
+    [DateHafr] nvarchar(10) NULL,
+    [DateHafrP] nvarchar(10) NULL,
+    [Omg] nvarchar(50) NULL,
+    [OmgP] nvarchar(50) NULL,
+    [Makan] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [Parvane] nvarchar(50) NULL,
+    [SharhP] nvarchar(500) NULL,
+    [ShParvane] nvarchar(50) NULL,
+    [PayanKar] numeric(18, 0) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zamin_Sanad] (
+    [id] int NULL,
+    [CodeZamin] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeSanad] nvarchar(50) NULL,
+    [NoeMalekiat] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [LastName] nvarchar(200) NULL,
+    [name] nvarchar(200) NULL,
+    [MizanMalekiat] numeric(18, 0) NULL,
+    [MalekAsli] int NULL,
+    [SharhMashai] nvarchar(500) NULL,
+    [flag] bit NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebParvane] (
+    [id] int NULL,
+    [Zavabet] smallint NULL,
+    [IdZ] smallint NULL,
+    [Karbari] smallint NULL,
+    [DateAs] nvarchar(10) NULL,
+    [DateTa] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [ZTH] int NULL,
+    [ZTA] int NULL,
+    [ZTD] int NULL,
+    [ZPB] int NULL,
+    [ZPS] int NULL,
+    [GrohRosta] smallint NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_P_zamayem] (
+    [name] nvarchar(200) NULL,
+    [name_file] nvarchar(200) NULL,
+    [id] int NULL,
+    [format] char(10) NULL,
+    [size] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [FrmName] nvarchar(50) NULL,
+    [CodeRadif] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_TanZimat_deh] (
+    [ShowExcel] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[tafsili_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [name_t] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_t2] nvarchar(200) NULL,
+    [name_m] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[tafsili_hasab2] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [name_t2] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[test_moror_dastachek] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_dasta] nvarchar(50) NULL,
+    [name_dasta] nvarchar(200) NULL,
+    [sh_sh] nvarchar(50) NULL,
+    [sh_pa] nvarchar(50) NULL,
+    [tadad] float NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[transmission] (
+    [Date] varbinary(max) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [SalErsal] varbinary(max) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_AR_Blok_ZirBlok] (
+    [name] nvarchar(200) NULL,
+    [id] int NULL,
+    [CodeBoluk] nvarchar(50) NULL,
+    [NameBoluk] nvarchar(200) NULL,
+    [Gheyrefaal] int NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevae_Adavat] (
+    [IdAavat] int NULL,
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar] (
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Sarparast] int NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar_AvalDore] (
+    [name] nvarchar(200) NULL,
+    [LastName] nvarchar(200) NULL,
+    [Talab] nvarchar(50) NULL,
+    [id] int NULL,
+    [CodeKhanevar] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Avarez] smallint NULL,
+    [DateDaryaft] nvarchar(10) NULL,
+    [Bedehi] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar_Parvane] (
+    [IdParvane] int NULL,
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar_RizMohasebat] (
+    [name] nvarchar(200) NULL,
+    [LastName] nvarchar(200) NULL,
+    [MablaghAvarez] nvarchar(50) NULL,
+    [Moavaghe] nvarchar(50) NULL,
+    [Takhfif] numeric(15, 2) NULL,
+    [BedehiGabli] numeric(18, 0) NULL,
+    [TalabGabli] numeric(18, 0) NULL,
+    [id] int NULL,
+    [CodeKhanevar] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateDaryaft] nvarchar(10) NULL,
+    [IdAvarez] numeric(18, 0) NULL,
+    [IdMohasebe] int NULL,
+    [IdRiz] int NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [DateMohasebe] nvarchar(10) NULL,
+    [IdGabz] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar_Zamin_AmKh_AmOm] (
+    [CodeKhanevar] int NULL,
+    [IdFard] int NULL,
+    [CodeAmKh] nvarchar(50) NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [AddressZamin] nvarchar(500) NULL,
+    [MasahatArseZ] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [MasahatAyanZ] nvarchar(50) NULL,
+    [parvaneDarad] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar_Zamin_AmOm] (
+    [IdAm] int NULL,
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[vorod] (
+    [name] nvarchar(200) NULL,
+    [code] numeric(18, 0) NULL,
+    [d_s_kh] nvarchar(50) NULL,
+    [ramze] nvarchar(50) NULL,
+    [sal] int NULL,
+    [arm] image NULL,
+    [tahia_poshtiban] nvarchar(50) NULL,
+    [bazyabi_poshtiban] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [kala] bit NULL,
+    [forosh_amval] nvarchar(50) NULL,
+    [havale_amval] nvarchar(50) NULL,
+    [shercat] nvarchar(50) NULL,
+    [sal_mali] nvarchar(50) NULL,
+    [anbar] nvarchar(50) NULL,
+    [vahed] nvarchar(50) NULL,
+    [hasab] nvarchar(50) NULL,
+    [tarif_karbar] nvarchar(50) NULL,
+    [takhir_ramz] nvarchar(50) NULL,
+    [bazkardan_gofl] nvarchar(50) NULL,
+    [gabz_riali] nvarchar(50) NULL,
+    [havale_riali] nvarchar(50) NULL,
+    [entagal_anbar] nvarchar(50) NULL,
+    [gabz_amval] nvarchar(50) NULL,
+    [mojode_aval] nvarchar(50) NULL,
+    [kardaks] nvarchar(50) NULL,
+    [gozaresh_anbardari] nvarchar(50) NULL,
+    [daftar_anbar] nvarchar(50) NULL,
+    [daftar_amval] nvarchar(50) NULL,
+    [mojode_a_d_a] nvarchar(50) NULL,
+    [mojode_a_d_a_v] nvarchar(50) NULL,
+    [entagalamval] nvarchar(50) NULL,
+    [DarkhastKar] nvarchar(50) NULL,
+    [DarKastKharid] nvarchar(50) NULL,
+    [DarkhastKala] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[vosol_bargashti1] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [vosol] int NULL,
+    [Bargashtsandog] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_s] int NULL DEFAULT ((0)),
+    [flag] bit NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[vosol_bargashti2] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id_chek] int NULL,
+    [code_g_bank] nvarchar(50) NULL,
+    [code_k_bank] nvarchar(50) NULL,
+    [code_m_bank] nvarchar(50) NULL,
+    [code_t_bank] nvarchar(50) NULL,
+    [code_t2_bank] nvarchar(50) NULL,
+    [code_g_bad] nvarchar(50) NULL,
+    [code_k_bad] nvarchar(50) NULL,
+    [code_m_bad] nvarchar(50) NULL,
+    [code_t_bad] nvarchar(50) NULL,
+    [code_t2_bad] nvarchar(50) NULL,
+    [code_gv_bad] nvarchar(50) NULL,
+    [code_zv_bad] nvarchar(50) NULL,
+    [code_g_bas] nvarchar(50) NULL,
+    [code_k_bas] nvarchar(50) NULL,
+    [code_m_bas] nvarchar(50) NULL,
+    [code_t_bas] nvarchar(50) NULL,
+    [code_t2_bas] nvarchar(50) NULL,
+    [code_gv_bas] nvarchar(50) NULL,
+    [code_zv_bas] nvarchar(50) NULL,
+    [vaziatgabi] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
+    [IdNagde] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[vosol_bargashti_show] (
+    [mablag_chek] numeric(15, 0) NULL,
+    [code] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[zamayem] (
+    [IdKarbar] int NULL DEFAULT ((0)),
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name] nvarchar(200) NULL,
+    [name_file] nvarchar(200) NULL,
+    [id] int NULL,
+    [format] char(10) NULL,
+    [size] int NULL,
+    [noe] smallint NULL DEFAULT ((0)),
+    [DateSabt] nvarchar(10) NULL,
+    [IdKarbarDel] int NULL DEFAULT ((0)),
+    [dateDel] nvarchar(10) NULL,
+    [Del] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[zirgroh_vabaste] (
+    [salmali] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [gofl] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_groh] int NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Ersal] bit NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [Sath] nvarchar(50) NULL,
+    [adamchapgovahi] int NULL DEFAULT ((0)),
+    [sarfnazar] nvarchar(50) NULL,
+    [Darsadkhak] nvarchar(50) NULL,
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_t2] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[zirgroh_vabaste_Address] (
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [salmali] int NULL,
+    [code_groh] int NULL,
+    [code_m] int NULL,
+    [Ostan] nvarchar(50) NULL,
+    [shahr] nvarchar(50) NULL,
+    [code_posti] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [email] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [shomaretamas] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[zirgroh_vabasteashgas] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [r] int NULL,
+    [code_m] int NULL,
+    [code_groh] int NULL
+)
+GO
+
+CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show]  AS  SELECT DISTINCT   CASE WHEN budje_baravard_eatabarat_jari_show_edari.salmali IS NOT NULL  THEN budje_baravard_eatabarat_jari_show_edari.salmali ELSE budje_baravard_eatabarat_jari_show_rostaye.salmali END AS salmali,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_a IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_a ELSE budje_baravard_eatabarat_jari_show_rostaye.code_a END AS code_a,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_sh IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_sh ELSE budje_baravard_eatabarat_jari_show_rostaye.code_sh END AS code_sh,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_b IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_b ELSE budje_baravard_eatabarat_jari_show_rostaye.code_b END AS code_b,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_da IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_da ELSE budje_baravard_eatabarat_jari_show_rostaye.code_da END AS code_da,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_dy IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_dy ELSE budje_baravard_eatabarat_jari_show_rostaye.code_dy END AS code_dy,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_g IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_g ELSE budje_baravard_eatabarat_jari_show_rostaye.code_g END AS code_g,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_m IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_m ELSE budje_baravard_eatabarat_jari_show_rostaye.code_m END AS code_m,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_t ELSE budje_baravard_eatabarat_jari_show_rostaye.code_t END AS code_t,    CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_hm IS NOT NULL       THEN budje_baravard_eatabarat_jari_show_edari.code_hm ELSE budje_baravard_eatabarat_jari_show_rostaye.code_hm END AS code_hm,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_m IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.name_m ELSE budje_baravard_eatabarat_jari_show_rostaye.name_m END AS name_m,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_ht IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_ht ELSE budje_baravard_eatabarat_jari_show_rostaye.code_ht END AS code_ht,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.name_t ELSE budje_baravard_eatabarat_jari_show_rostaye.name_t END AS name_t, budje_baravard_eatabarat_jari_show_edari.mab_pishnadi_e,       budje_baravard_eatabarat_jari_show_edari.mab_mosavab_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_p_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_e,     budje_baravard_eatabarat_jari_show_rostaye.mab_pishnadi_r, budje_baravard_eatabarat_jari_show_rostaye.mab_mosavab_r, budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_p_r,        budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_r FROM            budje_baravard_eatabarat_jari_show_edari FULL OUTER JOIN  budje_baravard_eatabarat_jari_show_rostaye ON budje_baravard_eatabarat_jari_show_edari.code_t2 = budje_baravard_eatabarat_jari_show_rostaye.code_t2 AND    budje_baravard_eatabarat_jari_show_edari.code_g = budje_baravard_eatabarat_jari_show_rostaye.code_g AND      budje_baravard_eatabarat_jari_show_edari.code_m = budje_baravard_eatabarat_jari_show_rostaye.code_m AND       budje_baravard_eatabarat_jari_show_edari.code_t = budje_baravard_eatabarat_jari_show_rostaye.code_t AND     budje_baravard_eatabarat_jari_show_edari.salmali = budje_baravard_eatabarat_jari_show_rostaye.salmali AND      budje_baravard_eatabarat_jari_show_edari.code_a = budje_baravard_eatabarat_jari_show_rostaye.code_a AND      budje_baravard_eatabarat_jari_show_edari.code_sh = budje_baravard_eatabarat_jari_show_rostaye.code_sh AND    budje_baravard_eatabarat_jari_show_edari.code_b = budje_baravard_eatabarat_jari_show_rostaye.code_b AND     budje_baravard_eatabarat_jari_show_edari.code_da = budje_baravard_eatabarat_jari_show_rostaye.code_da AND     budje_baravard_eatabarat_jari_show_edari.code_dy = budje_baravard_eatabarat_jari_show_rostaye.code_dy
+GO
+
+CREATE  FUNCTION [dbo].[budje_pishnahadi_daramad_f_show](@code_sal_gabl int,@code_sal_magabl int,@sal int,@TagsimArgam int,@testmohasebe int ) RETURNS table as return (  SELECT     code_h_t2, name_t2, CASE WHEN mab_p_v_g_dore_gabl > ' 0'  or @testmohasebe ='0'  THEN mab_p_v_g_dore_gabl ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_dore_gabl , CASE WHEN mab_p_b_m_dore_gabl > ' 0' or @testmohasebe ='0'  THEN mab_p_b_m_dore_gabl ELSE (select mab_boje_m from budje_pishnahadi_daramad where  code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_b_m_dore_gabl , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_sa_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_sa_mabna_baravord , CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_noh_mabna_baravord , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0'  or @testmohasebe ='0' THEN mab_p_v_g_sa_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl   and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END+ CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END as sum_mab_p_v_g ,salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy , mab_boje_p, sahm_jari, mab_boje_m, sahm_jari_m, mab_boje_motamem, sahm_jarie_motamem FROM         dbo.budje_pishnahadi_daramad_show AS a)
+GO
+
+CREATE  VIEW   budje_pishnahadi_daramad_show AS SELECT      serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,        serch_hasab.code_h_t2, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy,    budje_pishnahadi_daramad_1.mab_p_v_g_dore_gabl, budje_pishnahadi_daramad_1.mab_p_b_m_dore_gabl, budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord,          budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord, budje_pishnahadi_daramad_1.mab_boje_p, budje_pishnahadi_daramad_1.sahm_jari,         budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord + budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord AS sum_mab_p_v_g, budje_pishnahadi_daramad_1.mab_boje_m,         budje_pishnahadi_daramad_1.sahm_jari_m, budje_pishnahadi_daramad_1.mab_boje_motamem, budje_pishnahadi_daramad_1.sahm_jarie_motamem, budje_pishnahadi_daramad_1.mab_boje_motamem_p,        budje_pishnahadi_daramad_1.sahm_jarie_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,       serch_hasab.name_t,  budje_pishnahadi_daramad_1.MR5     FROM          budje_pishnahadi_daramad AS budje_pishnahadi_daramad_1 RIGHT OUTER JOIN       serch_hasab ON budje_pishnahadi_daramad_1.salmali = serch_hasab.salmali AND budje_pishnahadi_daramad_1.code_g = serch_hasab.code_g AND      budje_pishnahadi_daramad_1.code_k = serch_hasab.code_k AND budje_pishnahadi_daramad_1.code_m = serch_hasab.code_m AND       budje_pishnahadi_daramad_1.code_t = serch_hasab.code_t AND budje_pishnahadi_daramad_1.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_daramad_1.code_a = serch_hasab.code_a AND budje_pishnahadi_daramad_1.code_sh = serch_hasab.code_sh AND     budje_pishnahadi_daramad_1.code_b = serch_hasab.code_b AND budje_pishnahadi_daramad_1.code_da = serch_hasab.code_da AND         budje_pishnahadi_daramad_1.code_dy = serch_hasab.code_dy WHERE        (serch_hasab.code_g = '7') AND (serch_hasab.code_t2 > 0)
+GO
+
+CREATE  VIEW  budje_pishnahadi_hazinejari_show AS SELECT        serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,       serch_hasab.code_h_t2 AS code_h, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy, '0' AS g_fahal,          budje_pishnahadi_hazinejari.tadad_g_salmagabl, budje_pishnahadi_hazinejari.mab_g_salmagabl, budje_pishnahadi_hazinejari.tadad_mosavab_salgab,          budje_pishnahadi_hazinejari.mab_mosavab_salgabl, budje_pishnahadi_hazinejari.tadad_pishnadi, budje_pishnahadi_hazinejari.mab_pishnadi, budje_pishnahadi_hazinejari.tadad_mosavab,       budje_pishnahadi_hazinejari.mab_mosavab, budje_pishnahadi_hazinejari.tadad_motamem, budje_pishnahadi_hazinejari.mab_motamem, budje_pishnahadi_hazinejari.tadad_motamem_p,          budje_pishnahadi_hazinejari.mab_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,      serch_hasab.name_t FROM            budje_pishnahadi_hazinejari RIGHT OUTER JOIN         serch_hasab ON budje_pishnahadi_hazinejari.code_dy = serch_hasab.code_dy AND budje_pishnahadi_hazinejari.code_da = serch_hasab.code_da AND        budje_pishnahadi_hazinejari.code_b = serch_hasab.code_b AND budje_pishnahadi_hazinejari.code_sh = serch_hasab.code_sh AND        budje_pishnahadi_hazinejari.code_a = serch_hasab.code_a AND budje_pishnahadi_hazinejari.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_hazinejari.code_t = serch_hasab.code_t AND budje_pishnahadi_hazinejari.code_m = serch_hasab.code_m AND   budje_pishnahadi_hazinejari.code_k = serch_hasab.code_k AND budje_pishnahadi_hazinejari.code_g = serch_hasab.code_g AND        budje_pishnahadi_hazinejari.salmali = serch_hasab.salmali WHERE        (serch_hasab.code_g = '8') AND (serch_hasab.code_k = 1 OR       serch_hasab.code_k = 2) AND (serch_hasab.code_t2 > 0)
+GO
+
+CREATE VIEW [dbo].[daryaft_show_kol] AS SELECT        daryaft2.salmali, daryaft2.code_d, isnull( daryaft1.date ,daryaft2.date_daryaft) as date, daryaft1.sharh, daryaft1.sanad, daryaft1.falag, daryaft2.r, daryaft1.nagde, daryaft1.code_g_daryaftkonande,                          daryaft1.code_k_daryaftkonande, daryaft1.code_m_daryaftkonande, daryaft1.code_t_daryaftkonande, daryaft1.code_t2_daryaftkonande, daryaft1.code_gv_daryaftkonande,                          daryaft1.code_zv_daryaftkonande, daryaft1.code_g_daramad, daryaft1.code_k_daramad, daryaft1.code_m_daramad, daryaft1.code_t_daramad, daryaft1.code_t2_daramad,                          daryaft1.code_gv_daramad, daryaft1.code_zv_daramad, daryaft1.mablag_nagd, daryaft1.sh_phish, daryaft2.mablag_chek, daryaft2.sh_chek, daryaft2.date_chek, daryaft2.sh_jari,                          daryaft2.code_bank_shobe, nagde_vagozari_bank_max.code_g_daramad AS code_g_daramad_r, nagde_vagozari_bank_max.code_k_daramad AS code_k_daramad_r,                          nagde_vagozari_bank_max.code_m_daramad AS code_m_daramad_r, nagde_vagozari_bank_max.code_t_daramad AS code_t_daramad_r, nagde_vagozari_bank_max.code_t2_daramad AS code_t2_daramad_r,                          daryaft2.code_g_h_a, daryaft2.code_k_h_a, daryaft2.code_m_h_a, daryaft2.code_t_h_a, daryaft2.code_t2_h_a, daryaft2.code_gv_h_a, daryaft2.code_zv_h_a, daryaft2.code_g_t_a,                          daryaft2.code_k_t_a, daryaft2.code_m_t_a, daryaft2.code_t_t_a, daryaft2.code_t2_t_a, daryaft2.code_gv_t_a, daryaft2.code_zv_t_a, daryaft2.shomare_parvand,                         CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_daramad, nagde_vagozari_bank_max.code_h_daramd AS code_h_daramad_r,                          nagde_vagozari_bank_max.name_h_daramad AS name_h_daramad_r, code_hasab_3.code_h AS code_h_h_a, code_hasab_3.name_m AS name_h_h_a, CAST(zirgroh_vabaste_2.code_groh AS nvarchar(10))                          + CAST(zirgroh_vabaste_2.code_m AS nvarchar(10)) AS code_h_zv_h_a, zirgroh_vabaste_2.name_m AS name_h_zv_h_a, code_hasab_4.code_h AS code_h_t_a, code_hasab_4.name_m AS name_h_t_a,                          CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_t_a, zirgroh_vabaste_3.name_m AS name_h_zv_t_a, daryaft2.noe_chek,                           shobe_show.name_b + N' - ' + shobe_show.name AS name_bank_shobe, daryaft1.shomare_parvand1, daryaft2.id, daryaft2.noe, daryaft2.saheb_chek,                          nagde_vagozari_bank_max.code_g_bankr AS code_g_bank, nagde_vagozari_bank_max.code_k_bankr AS code_k_bank, nagde_vagozari_bank_max.code_m_bankr AS code_m_bank,                           nagde_vagozari_bank_max.code_t_bankr AS code_t_bank, nagde_vagozari_bank_max.code_t2_bankr AS code_t2_bank, daryaft2.vaziat, daryaft2.vaziat_farsi, daryaft2tarikhtagir_show_max.datetavafogi,                           nagde_vagozari_bank_max.code_h_bank, nagde_vagozari_bank_max.name_h_bank, daryaft2.salmali_aval, daryaft2.IdNagde, daryaft2.sabt, daryaft2.flag, daryaft2.date_daryaft,                          CASE WHEN nagde_vagozari_bank_max.id_r IS NOT NULL THEN nagde_vagozari_bank_max.id_r ELSE 0 END AS id_r, nagde_vagozari_bank_max.code_gv_daramad AS code_gv_daramad_r,                          nagde_vagozari_bank_max.code_zv_daramad AS code_zv_daramad_r, daryaft2.code_a, daryaft2.code_sh, daryaft2.code_b, daryaft2.code_da, daryaft2.code_dy, daryaft2.SharhChek,                           daryaft2.noe_chekA, daryaft2.IdKh, daryaft2.IdDa, daryaft2.IdVo, daryaft2.IdNe   FROM            daryaft1 RIGHT OUTER JOIN                         daryaft2 ON daryaft1.code_dy = daryaft2.code_dy AND daryaft1.code_da = daryaft2.code_da AND daryaft1.code_b = daryaft2.code_b AND daryaft1.code_sh = daryaft2.code_sh AND                         daryaft1.code_a = daryaft2.code_a AND daryaft1.salmali = daryaft2.salmali AND daryaft1.code_d = daryaft2.code_d LEFT OUTER JOIN                         zirgroh_vabaste AS zirgroh_vabaste_2 ON daryaft2.code_dy = zirgroh_vabaste_2.code_dy AND daryaft2.code_da = zirgroh_vabaste_2.code_da AND daryaft2.code_b = zirgroh_vabaste_2.code_b AND                          daryaft2.code_sh = zirgroh_vabaste_2.code_sh AND daryaft2.code_a = zirgroh_vabaste_2.code_a AND daryaft2.salmali = zirgroh_vabaste_2.salmali AND                         daryaft2.code_gv_h_a = zirgroh_vabaste_2.code_groh AND daryaft2.code_zv_h_a = zirgroh_vabaste_2.code_m LEFT OUTER JOIN                        code_hasab AS code_hasab_3 ON daryaft2.code_dy = code_hasab_3.code_dy AND daryaft2.code_da = code_hasab_3.code_da AND daryaft2.code_b = code_hasab_3.code_b AND                         daryaft2.code_sh = code_hasab_3.code_sh AND daryaft2.code_a = code_hasab_3.code_a AND daryaft2.salmali = code_hasab_3.salmali AND daryaft2.code_g_h_a = code_hasab_3.code_g AND                        daryaft2.code_k_h_a = code_hasab_3.code_k AND daryaft2.code_m_h_a = code_hasab_3.code_m AND daryaft2.code_t_h_a = code_hasab_3.code_t AND                         daryaft2.code_t2_h_a = code_hasab_3.code_t2 LEFT OUTER JOIN                         daryaft2tarikhtagir_show_max ON daryaft2.code_dy = daryaft2tarikhtagir_show_max.code_dy AND daryaft2.code_da = daryaft2tarikhtagir_show_max.code_da AND                         daryaft2.code_b = daryaft2tarikhtagir_show_max.code_b AND daryaft2.code_sh = daryaft2tarikhtagir_show_max.code_sh AND daryaft2.code_a = daryaft2tarikhtagir_show_max.code_a AND                         daryaft2.id = daryaft2tarikhtagir_show_max.id AND daryaft2.salmali = daryaft2tarikhtagir_show_max.salmali AND daryaft2.code_d = daryaft2tarikhtagir_show_max.code_d LEFT OUTER JOIN                         nagde_vagozari_bank_max ON daryaft2.code_dy = nagde_vagozari_bank_max.code_dy AND daryaft2.code_da = nagde_vagozari_bank_max.code_da AND                          daryaft2.code_b = nagde_vagozari_bank_max.code_b AND daryaft2.code_sh = nagde_vagozari_bank_max.code_sh AND daryaft2.code_a = nagde_vagozari_bank_max.code_a AND                          daryaft2.IdNagde = nagde_vagozari_bank_max.id_r AND daryaft2.salmali = nagde_vagozari_bank_max.salmali AND daryaft2.id = nagde_vagozari_bank_max.id LEFT OUTER JOIN                        code_hasab AS code_hasab_4 ON daryaft2.code_dy = code_hasab_4.code_dy AND daryaft2.code_da = code_hasab_4.code_da AND daryaft2.code_b = code_hasab_4.code_b AND                         daryaft2.code_sh = code_hasab_4.code_sh AND daryaft2.code_a = code_hasab_4.code_a AND daryaft2.code_t2_t_a = code_hasab_4.code_t2 AND daryaft2.code_t_t_a = code_hasab_4.code_t AND                        daryaft2.code_m_t_a = code_hasab_4.code_m AND daryaft2.code_k_t_a = code_hasab_4.code_k AND daryaft2.code_g_t_a = code_hasab_4.code_g AND                        daryaft2.salmali = code_hasab_4.salmali LEFT OUTER JOIN                       code_hasab ON daryaft2.code_dy = code_hasab.code_dy AND daryaft2.code_da = code_hasab.code_da AND daryaft2.code_b = code_hasab.code_b AND                        daryaft2.code_sh = code_hasab.code_sh AND daryaft2.code_a = code_hasab.code_a AND daryaft2.salmali = code_hasab.salmali AND daryaft2.code_t2_bank = code_hasab.code_t2 AND                        daryaft2.code_t_bank = code_hasab.code_t AND daryaft2.code_m_bank = code_hasab.code_m AND daryaft2.code_k_bank = code_hasab.code_k AND                        daryaft2.code_g_bank = code_hasab.code_g LEFT OUTER JOIN                       zirgroh_vabaste AS zirgroh_vabaste_3 ON daryaft2.code_dy = zirgroh_vabaste_3.code_dy AND daryaft2.code_da = zirgroh_vabaste_3.code_da AND daryaft2.code_b = zirgroh_vabaste_3.code_b AND                         daryaft2.code_sh = zirgroh_vabaste_3.code_sh AND daryaft2.code_a = zirgroh_vabaste_3.code_a AND daryaft2.code_zv_t_a = zirgroh_vabaste_3.code_m AND                         daryaft2.code_gv_t_a = zirgroh_vabaste_3.code_groh AND daryaft2.salmali = zirgroh_vabaste_3.salmali FULL OUTER JOIN                        shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND                         daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code  WHERE        (daryaft2.r > '0') AND (daryaft2.r IS NOT NULL)
+GO
+
+CREATE VIEW [dbo].[moshakashat_chek_k] AS SELECT        sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.code_hd, hasab_kol.name_h, sanad2.dae_ch, sanad2.mab_bas, sanad2.vagh, sanad2.code_g,     sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_s, sanad2.r, sanad2.salmali, sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da,    sanad2.code_dy, sanad2.code_t2d, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh, zirgroh_vabaste.name_m, sanad2.code_goroh_d, sanad2.code_zirgoroh_d,     sanad2.Telephone, sanad2.Adres, sanad2.shomare, sanad2.ShomareSheba, sanad2.Nazadebank, sanad2.ShMelli FROM            sanad2 INNER JOIN   hasab_kol ON sanad2.salmali = hasab_kol.salmali AND sanad2.code_gd = hasab_kol.code_g AND sanad2.code_kd = hasab_kol.code_k AND sanad2.code_md = hasab_kol.code_m AND     sanad2.code_td = hasab_kol.code_t AND sanad2.code_a = hasab_kol.code_a AND sanad2.code_sh = hasab_kol.code_sh AND sanad2.code_b = hasab_kol.code_b AND    sanad2.code_da = hasab_kol.code_da AND sanad2.code_dy = hasab_kol.code_dy AND sanad2.code_t2d = hasab_kol.code_t2 LEFT OUTER JOIN  zirgroh_vabaste ON sanad2.code_zirgoroh_d = zirgroh_vabaste.code_m AND sanad2.code_goroh_d = zirgroh_vabaste.code_groh AND sanad2.code_dy = zirgroh_vabaste.code_dy AND      sanad2.code_da = zirgroh_vabaste.code_da AND sanad2.code_b = zirgroh_vabaste.code_b AND sanad2.code_sh = zirgroh_vabaste.code_sh AND    sanad2.code_a = zirgroh_vabaste.code_a AND sanad2.salmali = zirgroh_vabaste.salmali
+GO
+
+CREATE VIEW [dbo].[p_As_Pardakht_Hogog_Mohasebe] AS SELECT        p_As_Pardakht_Hogog.code_p, p_As_Pardakht_Hogog_sarbarg.sal AS sal_jari, p_As_Pardakht_Hogog_sarbarg.mah AS mah_jari,    p_As_Pardakht_Hogog.mabalg_joze + p_As_Pardakht_Hogog.azafekari + p_As_Pardakht_Hogog.mamoriat + p_As_Pardakht_Hogog.jime + p_As_Pardakht_Hogog.eidi + dbo.p_As_Pardakht_Hogog.refahi+ dbo.p_As_Pardakht_Hogog.PayanKar AS magdar,     p_As_Pardakht_Hogog_sarbarg.code_a, p_As_Pardakht_Hogog_sarbarg.code_sh, p_As_Pardakht_Hogog_sarbarg.code_b, p_As_Pardakht_Hogog_sarbarg.code_da,    p_As_Pardakht_Hogog_sarbarg.code_dy, p_As_Pardakht_Hogog_sarbarg.code, p_As_Pardakht_Hogog_sarbarg.salmali, p_As_Pardakht_Hogog.mabalg_joze,     p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi FROM            p_As_Pardakht_Hogog INNER JOIN  p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND    p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND      p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND   p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy
+GO
+
+CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, p_As_Pardakht_Hogog.Bime , p_As_Pardakht_Hogog.Maliyat, p_As_Pardakht_Hogog.azafekarin, p_As_Pardakht_Hogog.mamoriatn, p_As_Pardakht_Hogog.jimen, p_As_Pardakht_Hogog.eidin,p_As_Pardakht_Hogog.mabalg_jozen, p_etlate_persnel.code_mali,p_As_Pardakht_Hogog.PayanKar,p_As_Pardakht_Hogog.PayanKarn , p_As_Pardakht_Hogog.refahi    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
+GO
+
+CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, dbo.p_Ev_Ahkam_Moshakhasat.sanavatsal , dbo.p_Ev_Ahkam_Moshakhasat.sanavatmah, dbo.p_Ev_Ahkam_Moshakhasat.sanavatroz ,dbo.p_Ev_Ahkam_Moshakhasat.Tabage,dbo.p_Ev_Ahkam_Moshakhasat.ChEstekhdamDaem,dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
+GO
+
+CREATE VIEW p_M_Mohasebe_HoGOgShowKoli AS SELECT        code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, '1' AS Expr1, '0' AS s1, '0' AS s2, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_HoGOg WHERE        (name_amalkar <> N'معوقه') UNION SELECT        code_estakhdam, sal_moaser, mah_moaser, code_p, name_amalkar, magdar, noe_amalkar, '2' AS Noe, sal_jari, mah_jari, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_Moavage_sanad_hoGOg WHERE        (name_amalkar <> N'خالص پرداختی') AND (name_amalkar <> N'معوقه') AND (name_amalkar <> N'مشمول بیمه') AND (name_amalkar <> N'مشمول مالیات') AND     (name_amalkar <> N'بیمه تامین اجتماعی سهم کارفرما') AND (name_amalkar <> N'بیمه خدمات درمانی سهم کار فرما')  AND (name_amalkar <> N'کارکرد موثر') AND (name_amalkar <> N'بیمه بیکاری') AND (name_amalkar <> N'بیمه بازنشستگی سهم کار فرما') AND (name_amalkar <> N'مشمول بازنشستگی') and   (name_amalkar <> N'معوقه مالیات')
+GO
+
+CREATE VIEW [dbo].[p_poste_sazemani_show] AS SELECT        dbo.p_poste_sazemani.code_post, dbo.p_poste_sazemani.id, dbo.p_poste_sazemani.parentId, dbo.p_poste_sazemani.sath, dbo.p_poste_sazemani.name_post, dbo.p_poste_sazemani.id_vahed,                          dbo.p_vahed_sazemani.nod_name AS name_vahed, dbo.p_poste_sazemani.sharh, dbo.p_poste_sazemani.code_a, dbo.p_poste_sazemani.code_sh, dbo.p_poste_sazemani.code_b,                           dbo.p_poste_sazemani.code_da, dbo.p_poste_sazemani.code_dy, dbo.p_poste_sazemani.code  FROM            dbo.p_poste_sazemani LEFT OUTER JOIN                         dbo.p_vahed_sazemani ON dbo.p_poste_sazemani.code_dy = dbo.p_vahed_sazemani.code_dy AND dbo.p_poste_sazemani.code_da = dbo.p_vahed_sazemani.code_da AND                          dbo.p_poste_sazemani.code_b = dbo.p_vahed_sazemani.code_b AND dbo.p_poste_sazemani.code_sh = dbo.p_vahed_sazemani.code_sh AND                         dbo.p_poste_sazemani.code_a = dbo.p_vahed_sazemani.code_a AND dbo.p_poste_sazemani.id_vahed = dbo.p_vahed_sazemani.id
+GO
+
+CREATE FUNCTION [dbo].[personel_motabar_mahane](@date_shoro  char(10) ,@dat_payan char(10) )   RETURNS table  as  return (  SELECT        code_p,(select top(1) name_p + ' ' + family_p  from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy    ) as name_k, olaviat,code_estakhdam code_estekhdam, sh_hokm,(select top(1) name_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as name_p,(select top(1) family_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as family_p, date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy  FROM            dbo.p_Ev_Ahkam_Moshakhasat as p_Ev_Ahkam_Moshakhasat_show where  code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as a where    p_Ev_Ahkam_Moshakhasat_show.code_a=a.code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=a.code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=a.code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=a.code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=a.code_dy and   a.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and a.vaziat=N'پایان خدمت' and   a.date_ejra<=@date_shoro and (a.date_atabar>=@dat_payan or a.date_atabar = '' or a.date_atabar is null) and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy )  and code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as c where  p_Ev_Ahkam_Moshakhasat_show.code_p=c.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and (c.vaziat=N'مرخصی پزشکی' or c.vaziat=N'مرخصی بدون حقوق')  and c.date_ejra<= @date_shoro and c.code_p not in ( select code_p from p_Ev_Ahkam_Moshakhasat_show as d where  c.code_p=d.code_p  and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and d.vaziat=N'برگشت از مرخصی'and   d.date_ejra<=@dat_payan and d.olaviat>c.olaviat ) )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan  and   ol.date_sodor<=@dat_payan  )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan and   ol.date_sodor<=@dat_payan and (ol.date_atabar>=@date_shoro  or ol.date_atabar = '' or ol.date_atabar is null))  and code_p  in (select code_p from p_etlate_persnel_show as ep where    g_fal<>'1' and    ep.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy   ) )
+GO
+
+CREATE VIEW [dbo].[print_nagdevagozarii_show]  AS SELECT        nagde_vagozari_daryafty1.code_gb as code_g_bankr, nagde_vagozari_daryafty1.code_kb as code_k_bankr, nagde_vagozari_daryafty1.code_mb as code_m_bankr, nagde_vagozari_daryafty1.code_tb as code_t_bankr,             nagde_vagozari_daryafty1.code_t2b as code_t2_bankr  , daryaft2.mablag_chek AS mablag_chek, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi AS date_chek,            daryaft2.sh_jari, zirgroh_vabaste.name_m AS namevabaste, daryaft2.id, shobe_show.name_k AS name_bank_shobe, nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code,             code_hasab.name_m AS name_bank_jari, CASE WHEN moshakhasat_bank.format_chap_chek IS NOT NULL THEN moshakhasat_bank.format_chap_chek ELSE '-1' END AS format_chap_chek,             nagde_vagozari_daryafty2.code_a, nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy,          daryaft2.SharhChek, zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel FROM            zirgroh_vabaste_Address RIGHT OUTER JOIN               zirgroh_vabaste ON zirgroh_vabaste_Address.code_dy = zirgroh_vabaste.code_dy AND zirgroh_vabaste_Address.code_da = zirgroh_vabaste.code_da AND         zirgroh_vabaste_Address.code_b = zirgroh_vabaste.code_b AND zirgroh_vabaste_Address.code_sh = zirgroh_vabaste.code_sh AND zirgroh_vabaste_Address.code_a = zirgroh_vabaste.code_a AND              zirgroh_vabaste_Address.salmali = zirgroh_vabaste.salmali AND zirgroh_vabaste_Address.code_m = zirgroh_vabaste.code_m AND           zirgroh_vabaste_Address.code_groh = zirgroh_vabaste.code_groh RIGHT OUTER JOIN             code_hasab INNER JOIN             nagde_vagozari_daryafty1 ON code_hasab.salmali = nagde_vagozari_daryafty1.salmali AND code_hasab.code_g = nagde_vagozari_daryafty1.code_gb AND                 code_hasab.code_k = nagde_vagozari_daryafty1.code_kb AND code_hasab.code_m = nagde_vagozari_daryafty1.code_mb AND                code_hasab.code_t = nagde_vagozari_daryafty1.code_tb AND code_hasab.code_t2 = nagde_vagozari_daryafty1.code_t2b AND             code_hasab.code_a = nagde_vagozari_daryafty1.code_a AND code_hasab.code_sh = nagde_vagozari_daryafty1.code_sh AND code_hasab.code_b = nagde_vagozari_daryafty1.code_b AND                code_hasab.code_da = nagde_vagozari_daryafty1.code_da AND code_hasab.code_dy = nagde_vagozari_daryafty1.code_dy RIGHT OUTER JOIN                   daryaft2tarikhtagir_show_max INNER JOIN             daryaft2 ON daryaft2tarikhtagir_show_max.id = daryaft2.id AND daryaft2tarikhtagir_show_max.salmali = daryaft2.salmali AND daryaft2tarikhtagir_show_max.code_d = daryaft2.code_d AND              daryaft2tarikhtagir_show_max.code_a = daryaft2.code_a AND daryaft2tarikhtagir_show_max.code_sh = daryaft2.code_sh AND daryaft2tarikhtagir_show_max.code_b = daryaft2.code_b AND                  daryaft2tarikhtagir_show_max.code_da = daryaft2.code_da AND daryaft2tarikhtagir_show_max.code_dy = daryaft2.code_dy INNER JOIN                nagde_vagozari_daryafty2 ON daryaft2.salmali = nagde_vagozari_daryafty2.salmali AND daryaft2.id = nagde_vagozari_daryafty2.id_chek AND                 daryaft2.code_a = nagde_vagozari_daryafty2.code_a AND daryaft2.code_sh = nagde_vagozari_daryafty2.code_sh AND daryaft2.code_b = nagde_vagozari_daryafty2.code_b AND                daryaft2.code_da = nagde_vagozari_daryafty2.code_da AND daryaft2.code_dy = nagde_vagozari_daryafty2.code_dy ON nagde_vagozari_daryafty1.salmali = nagde_vagozari_daryafty2.salmali AND               nagde_vagozari_daryafty1.code = nagde_vagozari_daryafty2.code AND              nagde_vagozari_daryafty1.code_a = nagde_vagozari_daryafty2.code_a AND nagde_vagozari_daryafty1.code_sh = nagde_vagozari_daryafty2.code_sh AND                 nagde_vagozari_daryafty1.code_b = nagde_vagozari_daryafty2.code_b AND nagde_vagozari_daryafty1.code_da = nagde_vagozari_daryafty2.code_da AND                 nagde_vagozari_daryafty1.code_dy = nagde_vagozari_daryafty2.code_dy LEFT OUTER JOIN               shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND               daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code ON             zirgroh_vabaste.code_dy = daryaft2.code_dy AND zirgroh_vabaste.code_da = daryaft2.code_da AND zirgroh_vabaste.code_b = daryaft2.code_b AND              zirgroh_vabaste.code_sh = daryaft2.code_sh AND zirgroh_vabaste.code_a = daryaft2.code_a AND zirgroh_vabaste.code_m = daryaft2.code_zv_h_a AND            zirgroh_vabaste.code_groh = daryaft2.code_gv_h_a AND zirgroh_vabaste.salmali = daryaft2.salmali LEFT OUTER JOIN        moshakhasat_bank ON nagde_vagozari_daryafty1.code_dy = moshakhasat_bank.code_dy AND nagde_vagozari_daryafty1.code_da = moshakhasat_bank.code_da AND         nagde_vagozari_daryafty1.code_b = moshakhasat_bank.code_b AND nagde_vagozari_daryafty1.code_sh = moshakhasat_bank.code_sh AND         nagde_vagozari_daryafty1.code_a = moshakhasat_bank.code_a AND nagde_vagozari_daryafty1.code_t2b = moshakhasat_bank.code_t2 AND       nagde_vagozari_daryafty1.code_tb = moshakhasat_bank.code_t AND nagde_vagozari_daryafty1.code_mb = moshakhasat_bank.code_m AND       nagde_vagozari_daryafty1.code_kb = moshakhasat_bank.code_k AND nagde_vagozari_daryafty1.code_gb = moshakhasat_bank.code_g AND         nagde_vagozari_daryafty1.salmali = moshakhasat_bank.salmali GROUP BY daryaft2.mablag_chek,nagde_vagozari_daryafty1.code_gb, nagde_vagozari_daryafty1.code_kb, nagde_vagozari_daryafty1.code_mb, nagde_vagozari_daryafty1.code_tb,   nagde_vagozari_daryafty1.code_t2b, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi, daryaft2.sh_jari, zirgroh_vabaste.name_m, daryaft2.id, shobe_show.name_k,      nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code, code_hasab.name_m, moshakhasat_bank.format_chap_chek, nagde_vagozari_daryafty2.code_a,     nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy, daryaft2.SharhChek,    zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel
+GO
+
+CREATE VIEW [dbo].[sanad] AS SELECT        sanad1.salmali, sanad1.code_s, sanad1.date_s, sanad1.sharh, sanad1.taraz, sanad1.sabt_m, sanad1.sabt_g, sanad1.sum_bad, sanad1.sum_bas, sanad1.ekhtalaf,       sanad2.r, sanad2.code_h, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_mh, sanad2.sharh_articl, sanad2.mab_bad,      sanad2.mab_bas, code_hasab.name_m, markaz_hazene.name_m AS name_ma, sanad1.id, isnull(sanad1.noe,0) as noe , CASE WHEN sanad2.mab_bad > 0 THEN 1 ELSE 2 END AS noe_bad_bas,       CASE WHEN sanad2.code_mh > 0 AND sanad2.code_zirgoroh > 0 THEN ltrim(rtrim(CAST(sanad2.code_h AS nvarchar(25)))) + CAST(sanad2.code_goroh AS nvarchar(10))     + CAST(sanad2.code_zirgoroh AS nvarchar(10)) ELSE sanad2.code_h END AS code_h_m, CASE WHEN sanad2.code_mh > 0 AND      sanad2.code_zirgoroh > 0 THEN zirgroh_vabaste.name_m ELSE code_hasab.name_m END AS name_h_m, sanad1.code_sal, sanad2.sh_atf, isnull(sanad2.noe_atf,'') as noe_atf, sanad2.shomare,      sanad2.dae_ch, sanad2.code_hd, sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.vagh, sanad1.code_a, sanad1.code_sh,    sanad1.code_b, sanad1.code_da, sanad1.code_dy, sanad2.chek, sanad2.sh_fish, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh,   zirgroh_vabaste.name_m AS name_vabaste,sanad2.CodeSEtebar, dbo.sanad1.Atf   FROM            zirgroh_vabaste RIGHT OUTER JOIN    sanad2 ON zirgroh_vabaste.salmali = sanad2.salmali  AND zirgroh_vabaste.code_m3 = sanad2.code_m3  AND zirgroh_vabaste.code_m2 = sanad2.code_m2 AND zirgroh_vabaste.code_m1 = sanad2.code_m1 AND zirgroh_vabaste.code_m = sanad2.code_zirgoroh AND zirgroh_vabaste.code_groh = sanad2.code_goroh AND     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.code_sh = sanad2.code_sh AND zirgroh_vabaste.code_b = sanad2.code_b AND       zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_dy = sanad2.code_dy LEFT OUTER JOIN     code_hasab ON sanad2.code_t2 = code_hasab.code_t2 AND sanad2.code_dy = code_hasab.code_dy AND sanad2.code_da = code_hasab.code_da AND    sanad2.code_b = code_hasab.code_b AND sanad2.code_sh = code_hasab.code_sh AND sanad2.code_a = code_hasab.code_a AND sanad2.salmali = code_hasab.salmali AND     sanad2.code_g = code_hasab.code_g AND sanad2.code_k = code_hasab.code_k AND sanad2.code_m = code_hasab.code_m AND    sanad2.code_t = code_hasab.code_t RIGHT OUTER JOIN   sanad1 ON sanad2.code_dy = sanad1.code_dy AND sanad2.code_da = sanad1.code_da AND sanad2.code_b = sanad1.code_b AND     sanad2.code_sh = sanad1.code_sh AND sanad2.code_a = sanad1.code_a AND sanad2.salmali = sanad1.salmali AND sanad2.code_s = sanad1.code_s LEFT OUTER JOIN     ertabat_markaz_hazeine ON sanad2.code_dy = ertabat_markaz_hazeine.code_dy AND sanad2.code_da = ertabat_markaz_hazeine.code_da AND        sanad2.code_b = ertabat_markaz_hazeine.code_b AND sanad2.code_sh = ertabat_markaz_hazeine.code_sh AND sanad2.code_a = ertabat_markaz_hazeine.code_a AND       sanad2.code_g = ertabat_markaz_hazeine.code_g AND sanad2.salmali = ertabat_markaz_hazeine.salmali AND sanad2.code_k = ertabat_markaz_hazeine.code_k AND      sanad2.code_m = ertabat_markaz_hazeine.code_m AND sanad2.code_t = ertabat_markaz_hazeine.code_t AND sanad2.code_mh = ertabat_markaz_hazeine.code_mh LEFT OUTER JOIN       markaz_hazene ON ertabat_markaz_hazeine.code_dy = markaz_hazene.code_dy AND ertabat_markaz_hazeine.code_da = markaz_hazene.code_da AND     ertabat_markaz_hazeine.code_b = markaz_hazene.code_b AND ertabat_markaz_hazeine.code_sh = markaz_hazene.code_sh AND   ertabat_markaz_hazeine.code_a = markaz_hazene.code_a AND ertabat_markaz_hazeine.salmali = markaz_hazene.salmali AND   ertabat_markaz_hazeine.code_mh = markaz_hazene.code_m
+GO
+
+CREATE VIEW [dbo].[sanad_kol] AS SELECT        sanad.salmali, sanad.code_s, sanad.date_s, sanad.sharh, sanad.taraz, sanad.sabt_m, sanad.sabt_g, sanad.sum_bad, sanad.sum_bas, sanad.ekhtalaf, sanad.r,                          sanad.code_h, sanad.code_g, sanad.code_k, sanad.code_m, sanad.code_t, sanad.code_mh, LTRIM(RTRIM(sanad.sharh_articl)) AS sharh_articl, sanad.mab_bad, sanad.mab_bas,                           sanad.name_m, sanad.id, sanad.noe, sanad.noe_bad_bas, sanad.code_h_m, sanad.name_h_m, sanad.code_sal, sanad.sh_atf, sanad.noe_atf, kol_hasab.code_h AS code_hk,                          LTRIM(RTRIM(kol_hasab.name_k)) AS name_k, moein_hasab.code_h AS code_hm, LTRIM(RTRIM(moein_hasab.name_m)) AS name_mh, sanad.name_m AS name_t, sanad.shomare, sanad.code_a,                          sanad.code_sh, sanad.code_b, sanad.code_da, sanad.code_dy, sanad.chek, sanad.sh_fish, sanad.code_t2, sanad.code_goroh, sanad.code_zirgoroh, tafsili_hasab.code_h AS code_ht,                         LTRIM(RTRIM(tafsili_hasab.name_t)) AS name_ht, LTRIM(RTRIM(sanad.name_vabaste)) AS name_vabaste, code_hasab.name_m AS name_h, sanad.Atf FROM            sanad INNER JOIN                        kol_hasab ON sanad.salmali = kol_hasab.salmali AND sanad.code_g = kol_hasab.code_g AND sanad.code_k = kol_hasab.code_k AND sanad.code_a = kol_hasab.code_a AND                       sanad.code_sh = kol_hasab.code_sh AND sanad.code_b = kol_hasab.code_b AND sanad.code_da = kol_hasab.code_da AND sanad.code_dy = kol_hasab.code_dy INNER JOIN                      moein_hasab ON sanad.salmali = moein_hasab.salmali AND sanad.code_g = moein_hasab.code_g AND sanad.code_k = moein_hasab.code_k AND                      sanad.code_m = moein_hasab.code_m AND sanad.code_a = moein_hasab.code_a AND sanad.code_sh = moein_hasab.code_sh AND sanad.code_b = moein_hasab.code_b AND                     sanad.code_da = moein_hasab.code_da AND sanad.code_dy = moein_hasab.code_dy LEFT OUTER JOIN                    code_hasab ON sanad.code_t2 = code_hasab.code_t2 AND sanad.code_dy = code_hasab.code_dy AND sanad.code_da = code_hasab.code_da AND                    sanad.code_b = code_hasab.code_b AND sanad.code_sh = code_hasab.code_sh AND sanad.code_a = code_hasab.code_a AND sanad.code_t = code_hasab.code_t AND                   sanad.code_m = code_hasab.code_m AND sanad.code_k = code_hasab.code_k AND sanad.code_g = code_hasab.code_g AND sanad.salmali = code_hasab.salmali LEFT OUTER JOIN                 tafsili_hasab ON sanad.code_dy = tafsili_hasab.code_dy AND sanad.code_da = tafsili_hasab.code_da AND sanad.code_b = tafsili_hasab.code_b AND                 sanad.code_sh = tafsili_hasab.code_sh AND sanad.code_a = tafsili_hasab.code_a AND sanad.salmali = tafsili_hasab.salmali AND sanad.code_g = tafsili_hasab.code_g AND                  sanad.code_k = tafsili_hasab.code_k AND sanad.code_m = tafsili_hasab.code_m AND sanad.code_t = tafsili_hasab.code_t
+GO
+
+CREATE VIEW [dbo].[show_dehyari]  AS  SELECT   dehyari.code_a, astan.name_a, dehyari.code_sh, shahrastan.name_sh, dehyari.code_b, bakhsh.name_b,  dehyari.code_da, dahastan.name_da, dehyari.code_dy, dehyari.name_dy, dehyari.code_posty, dehyari.tel, dehyari.fax,   dehyari.adress, dehyari.arm, dehyari.codeing_p, dehyari.sabt,dehyari.Daraje,dehyari.Groh,Jamiyat,Kanevar        , dehyari.Bostan, dehyari.AtashNeshani, dehyari.GameZobale, dehyari.HamleZpbale, dehyari.GolzarShohada, dehyari.Aramestan, dehyari.Gasalkhane, dehyari.Email,NameLatin,ShenaseMaliyati,KilidKhososi,sh_egtasadi,KilidOmomi  FROM       dehyari INNER JOIN  astan ON dehyari.code_a = astan.code_a INNER JOIN  shahrastan ON dehyari.code_a = shahrastan.code_a AND dehyari.code_sh = shahrastan.code_sh INNER JOIN   bakhsh ON dehyari.code_a = bakhsh.code_a AND dehyari.code_sh = bakhsh.code_sh AND     dehyari.code_b = bakhsh.code_b INNER JOIN   dahastan ON dehyari.code_a = dahastan.code_a AND dehyari.code_sh = dahastan.code_sh AND    dehyari.code_b = dahastan.code_b AND dehyari.code_da = dahastan.code_da
+GO
+
+CREATE VIEW [dbo].[show_moror_dasta_chek] AS SELECT        moror_dasta_chek.salmali, moror_dasta_chek.code_hb, moror_dasta_chek.name_hb, moror_dasta_chek.code_gb, moror_dasta_chek.code_kb, moror_dasta_chek.code_mb,                         moror_dasta_chek.code_tb, moror_dasta_chek.code_d, moror_dasta_chek.name_d, moror_dasta_chek.mablag, moror_dasta_chek.date_ch, moror_dasta_chek.vazeat, moror_dasta_chek.code_dar,                       moror_dasta_chek.name_dar, moror_dasta_chek.code_g_dar, moror_dasta_chek.code_k_dar, moror_dasta_chek.code_m_dar, moror_dasta_chek.code_t_dar, moror_dasta_chek.sh_chek,                       moror_dasta_chek.r, sanad2.code_s, moror_dasta_chek.code_a, moror_dasta_chek.code_sh, moror_dasta_chek.code_b, moror_dasta_chek.code_da, moror_dasta_chek.code_dy,                      moror_dasta_chek.code_t2b, RTRIM(CAST(zirgroh_vabaste.code_groh AS nvarchar(10))) + RTRIM(CAST(zirgroh_vabaste.code_m AS nvarchar(10))) AS code_v, zirgroh_vabaste.name_m AS name_v,                  sanad2.vagh, moror_dasta_chek.mablagd, moror_dasta_chek.date_chd, moror_dasta_chek.babatd, moror_dasta_chek.daryaftkonandehh, moror_dasta_chek.vazeatd FROM            zirgroh_vabaste RIGHT OUTER JOIN                         sanad2 ON zirgroh_vabaste.code_m3 = sanad2.code_m3d AND zirgroh_vabaste.code_m2 = sanad2.code_m2d AND zirgroh_vabaste.code_m1 = sanad2.code_m1d AND                       zirgroh_vabaste.code_m = sanad2.code_zirgoroh_d AND zirgroh_vabaste.code_groh = sanad2.code_goroh_d AND zirgroh_vabaste.code_dy = sanad2.code_dy AND                         zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_b = sanad2.code_b AND zirgroh_vabaste.code_sh = sanad2.code_sh AND                     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.salmali = sanad2.salmali RIGHT OUTER JOIN                      moror_dasta_chek ON sanad2.code_t2 = moror_dasta_chek.code_t2b AND sanad2.code_dy = moror_dasta_chek.code_dy AND sanad2.code_da = moror_dasta_chek.code_da AND                        sanad2.code_b = moror_dasta_chek.code_b AND sanad2.code_sh = moror_dasta_chek.code_sh AND sanad2.code_a = moror_dasta_chek.code_a AND                       sanad2.salmali = moror_dasta_chek.salmali AND sanad2.code_g = moror_dasta_chek.code_gb AND sanad2.code_k = moror_dasta_chek.code_kb AND                        sanad2.code_m = moror_dasta_chek.code_mb AND sanad2.code_t = moror_dasta_chek.code_tb AND sanad2.shomare = moror_dasta_chek.sh_chek AND sanad2.mab_bas > 0 AND                     sanad2.chek = 1
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT     budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m,                      budje_pishnahadi_daramad_show.code_t, budje_pishnahadi_daramad_show.code_t2, budje_pishnahadi_daramad_show.code_hk,                     budje_pishnahadi_daramad_show.name_k, budje_pishnahadi_daramad_show.code_hm, budje_pishnahadi_daramad_show.name_m,                    budje_pishnahadi_daramad_show.code_ht, budje_pishnahadi_daramad_show.name_t, budje_pishnahadi_daramad_show.code_h_t2,                     budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL                     THEN round((sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_p ELSE 0 END AS mab_boje_p,                    budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL                     THEN budje_pishnahadi_daramad_show.mab_boje_m ELSE 0 END AS mab_boje_m,                    budje_pishnahadi_daramad_show.sahm_jari_m, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_motamem ELSE 0 END AS  mab_boje_motamem,                   budje_pishnahadi_daramad_show.sahm_jarie_motamem,CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL                  THEN budje_pishnahadi_daramad_show.mab_boje_motamem_p ELSE 0 END AS  mab_boje_motamem_p,                 budje_pishnahadi_daramad_show.sahm_jarie_motamem_p FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                sanad_jamA ( @dateAs,@dateTa )  as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                 budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                 budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                 budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                 budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND               budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND              budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND             budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND          budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy WHERE    budje_pishnahadi_daramad_show.salmali =@sal and  (budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[Tafrigbodjetafsili]  ( @date_s_min char(10),@date_s_max char(10), @code_s_min int, @code_s_max int     )AS begin if @code_s_min > 0   begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,   serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,  serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,  serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,  serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,     serch_hasab_tafrig_tafzel.name_t2 FROM            sanad_kol FULL OUTER JOIN   serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND    sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR    sanad_kol.noe IS NULL)AND     sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t AND     sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND     sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali    and  sanad_kol.code_s between @code_s_min and @code_s_max  FULL OUTER JOIN    boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND      serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND     serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,     serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,      serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,         serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null  end  else  begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,  serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,    serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end  AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,   serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,     serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,    serch_hasab_tafrig_tafzel.name_t2  FROM            sanad_kol FULL OUTER JOIN  serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND   sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND  sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t  AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR  sanad_kol.noe IS NULL) AND  sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND  sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali     and  sanad_kol.date_s between @date_s_min and @date_s_max FULL OUTER JOIN  boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND    serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND   serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali  GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,   serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,     serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,      serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null end end
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_Zamin] AS SELECT        Table_ER_Zamin.Address, Table_ER_Khanevar_Afrad.CodeMelli, Table_ER_Zamin.Sanad, Table_ER_Zamin.Chah, Table_ER_Zamin.Karbari, Table_ER_Zamin.NoeZamin,   Table_ER_Zamin.Gharb, Table_ER_Zamin.Sharg, Table_ER_Zamin.Jonub, Table_ER_Zamin.Shomal, Table_ER_Khanevar_Afrad.CodeKhanevar, Table_ER_Khanevar_Afrad.Name,    Table_ER_Khanevar_Afrad.LastName, Table_ER_Zamin.code_dy, Table_ER_Zamin.Id, Table_ER_Khanevar_Afrad.Id AS IdFard, Table_ER_Khanevar_Afrad.Sarparast,    Table_ER_Zamin.Name AS NameTag, Table_ER_Zamin.LastName AS LastNameTag, Table_ER_Khanevar_Afrad.ShShenasname, Table_ER_Khanevar_Afrad.NamePedar,Table_ER_Zamin.ShPelak,Table_ER_Zamin.Bakh , Table_ER_Zamin.Gatae , Table_ER_Zamin.Hoze,Table_ER_Khanevar_Afrad.Id as IdKh  FROM            Table_ER_Khanevar_Afrad INNER JOIN   Table_ER_Zamin ON Table_ER_Khanevar_Afrad.Id = Table_ER_Zamin.Name AND Table_ER_Khanevar_Afrad.CodeKhanevar = Table_ER_Zamin.LastName AND  Table_ER_Khanevar_Afrad.code_dy = Table_ER_Zamin.code_dy
+GO
+
