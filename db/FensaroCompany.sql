@@ -6945,3 +6945,292 @@ GO
 CREATE VIEW [dbo].[View_Khanevar_Zamin] AS SELECT        Table_ER_Zamin.Address, Table_ER_Khanevar_Afrad.CodeMelli, Table_ER_Zamin.Sanad, Table_ER_Zamin.Chah, Table_ER_Zamin.Karbari, Table_ER_Zamin.NoeZamin,   Table_ER_Zamin.Gharb, Table_ER_Zamin.Sharg, Table_ER_Zamin.Jonub, Table_ER_Zamin.Shomal, Table_ER_Khanevar_Afrad.CodeKhanevar, Table_ER_Khanevar_Afrad.Name,    Table_ER_Khanevar_Afrad.LastName, Table_ER_Zamin.code_dy, Table_ER_Zamin.Id, Table_ER_Khanevar_Afrad.Id AS IdFard, Table_ER_Khanevar_Afrad.Sarparast,    Table_ER_Zamin.Name AS NameTag, Table_ER_Zamin.LastName AS LastNameTag, Table_ER_Khanevar_Afrad.ShShenasname, Table_ER_Khanevar_Afrad.NamePedar,Table_ER_Zamin.ShPelak,Table_ER_Zamin.Bakh , Table_ER_Zamin.Gatae , Table_ER_Zamin.Hoze,Table_ER_Khanevar_Afrad.Id as IdKh  FROM            Table_ER_Khanevar_Afrad INNER JOIN   Table_ER_Zamin ON Table_ER_Khanevar_Afrad.Id = Table_ER_Zamin.Name AND Table_ER_Khanevar_Afrad.CodeKhanevar = Table_ER_Zamin.LastName AND  Table_ER_Khanevar_Afrad.code_dy = Table_ER_Zamin.code_dy
 GO
 
+-- ---------------------------------------------------------------------------------------------
+-- Routines the code calls but never creates, written from their callers.
+-- ---------------------------------------------------------------------------------------------
+-- mazaya items in force in month @sal_rooz/@mah_rooz under the last issue up to @sale_sodor/@mahe_sodor,
+-- one row per item and employment type (monthly input forms read 0 code_makhfi, 11 name, 12 noe,
+-- and filter by code_estekhdam and the organisation codes).
+CREATE PROCEDURE [dbo].[mazaya_motabar_Ev_Etelaate_Mahane] (@sal_rooz int, @mah_rooz int, @sale_sodor int, @mahe_sodor int) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_mazaya, m.noe_mazaya, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_mazaya_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = k.name_mazaya AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_mazaya_khososiat AS x
+        WHERE x.name_mazaya = k.name_mazaya AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sale_sodor * 100 + @mahe_sodor)
+GO
+
+-- kosorat items in force in month @sal_rooz/@mah_rooz under the last issue up to @sale_sodor/@mahe_sodor,
+-- one row per item and employment type (monthly input forms read 0 code_makhfi, 11 name, 12 noe,
+-- and filter by code_estekhdam and the organisation codes).
+CREATE PROCEDURE [dbo].[kosorat_motabar_Ev_Etelaate_Mahane] (@sal_rooz int, @mah_rooz int, @sale_sodor int, @mahe_sodor int) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_kosorat, m.noe_kosorat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_kosorat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = k.name_kosorat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_kosorat_khososiat AS x
+        WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sale_sodor * 100 + @mahe_sodor)
+GO
+
+-- taahodat items in force in month @sal_rooz/@mah_rooz under the last issue up to @sale_sodor/@mahe_sodor,
+-- one row per item and employment type (monthly input forms read 0 code_makhfi, 11 name, 12 noe,
+-- and filter by code_estekhdam and the organisation codes).
+CREATE PROCEDURE [dbo].[taahodat_Ev_Etelaate_Mahane] (@sal_rooz int, @mah_rooz int, @sale_sodor int, @mahe_sodor int) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_taahodat, m.noe_taahodat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_taahodat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = k.name_taahodat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_taahodat_khososiat AS x
+        WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sale_sodor * 100 + @mahe_sodor)
+GO
+
+-- Benefits in force in month @sal_rooz/@mah_rooz, for the pay lines of decree @sh_hokm (F_Frm_Ev_Ahkam_Hogog).
+CREATE PROCEDURE [dbo].[mazaya_motabar_Ev_Ahkam_Hogog] (@sal_rooz int, @mah_rooz int, @sh_hokm int) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_mazaya, m.noe_mazaya, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_mazaya_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = k.name_mazaya AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_mazaya_khososiat AS x
+        WHERE x.name_mazaya = k.name_mazaya AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- kosorat items in force in month @sal_rooz/@mah_rooz, for deduction order @sh_hokm of @code_personel (F_Frm_Ev_Hokm_Kosor_Kosor).
+CREATE PROCEDURE [dbo].[kosorat_motabar_Hokm_Kosor] (@sal_rooz int, @mah_rooz int, @sh_hokm int, @code_personel nvarchar(50)) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_kosorat, m.noe_kosorat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_kosorat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = k.name_kosorat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_kosorat_khososiat AS x
+        WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- kosorat items in force in month @sal_rooz/@mah_rooz (F_Frm_Ev_Hokm_Kosor_Kosor.3).
+CREATE PROCEDURE [dbo].[kosorat_motabar_Hokm_Kosor_test] (@sal_rooz int, @mah_rooz int, @code_personel nvarchar(50)) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_kosorat, m.noe_kosorat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_kosorat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = k.name_kosorat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_kosorat_khososiat AS x
+        WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- taahodat items in force in month @sal_rooz/@mah_rooz, for deduction order @sh_hokm of @code_personel (F_Frm_Ev_Hokm_Kosor_Kosor).
+CREATE PROCEDURE [dbo].[taahodat_motabar_Hokm_Kosor] (@sal_rooz int, @mah_rooz int, @sh_hokm int, @code_personel nvarchar(50)) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_taahodat, m.noe_taahodat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_taahodat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = k.name_taahodat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_taahodat_khososiat AS x
+        WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- taahodat items in force in month @sal_rooz/@mah_rooz (F_Frm_Ev_Hokm_Kosor_Kosor.3).
+CREATE PROCEDURE [dbo].[taahodat_motabar_Hokm_Kosor_test] (@sal_rooz int, @mah_rooz int, @code_personel nvarchar(50)) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
+       k.name_taahodat, m.noe_taahodat, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_taahodat_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = k.name_taahodat AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_ejra * 100 + k.mahe_ejra <= @sal_rooz * 100 + @mah_rooz
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_taahodat_khososiat AS x
+        WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- Work-time items (karkard) in force in month @sal_rooz/@mah_rooz: the last issue up to that month
+-- of each item per employment type. Callers read 0 code_makhfi, 9 name_karkard, 13 noe_karkard (day,
+-- hour or minute) and filter by code_estekhdam, olaviat and the organisation codes.
+CREATE PROCEDURE [dbo].[karkard_Ev_Etelaate_Mahane] (@sal_rooz int, @mah_rooz int) AS
+SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+       k.estegrar, k.entegal, k.anbashtgar, k.name_karkard, k.moavage, m.olaviat, k.Sabt, k.noe_karkard,
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_karkard_khososiat AS k
+     INNER JOIN dbo.p_av_karkard AS m ON m.name_karkard = k.name_karkard AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND k.sale_sodor * 100 + k.mahe_sodor = (SELECT MAX(x.sale_sodor * 100 + x.mahe_sodor) FROM dbo.p_av_karkard_khososiat AS x
+        WHERE x.name_karkard = k.name_karkard AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND x.sale_sodor * 100 + x.mahe_sodor <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- Leave types in force in month @sal_rooz/@mah_rooz with their ceilings and carry-over limits
+-- (D_Frm_Av_Morakhasi_Mojavez, DateFunction): the last setting up to that month of each leave type.
+CREATE PROCEDURE [dbo].[morakhasie_motabar] (@sal_rooz int, @mah_rooz int) AS
+SELECT m.code_morakhasi, m.code_estekhdam, m.name_karkard, k.sale_ejra, k.mahe_ejra,
+       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
+       m.megyas, m.noe_morakhasi, m.code_makhfi_karkard, k.estegrar, k.entegale_kol, k.moaser_bazkharid,
+       k.adame_sodore_mojavez, k.ejaze_pish_estefade, k.morakhasi_bedune_hogug, k.code_morakhasie_bedune_hogug,
+       k.mande_rooz, k.mande_saat, k.mande_dagige, k.mande_sabet, k.zakhire, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_morakhasi_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = k.code_morakhasi AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
+        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal_rooz * 100 + @mah_rooz)
+GO
+
+-- Staff in service on @date_rooz (Shamsi yyyy/mm/dd): personel_motabar_mahane over that one day.
+-- Callers read code_p, code_estekhdam or code_estakhdam, sh_hokm and the organisation codes.
+CREATE PROCEDURE [dbo].[Persnel_motabar] (@date_rooz char(10)) AS
+SELECT code_p, name_k, olaviat, code_estekhdam, code_estekhdam AS code_estakhdam, sh_hokm, name_p, family_p,
+       date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy
+FROM dbo.personel_motabar_mahane(@date_rooz, @date_rooz)
+GO
+
+-- Leave balances carried over from fiscal year @code_salmali (D_Frm_Av_Morakhasi_Entegal binds
+-- code_p, name_p, name_karkard, mande_rooz, mande_saat, mande_dagige, code_morakhasi): the opening
+-- balances recorded for that year of the staff of employment type @code_estekhdam in service on
+-- @tarikhe_rooz, for the leave types in force (morakhasi types that carry over).
+CREATE PROCEDURE [dbo].[Mande] (@tarikhe_rooz char(10), @sal_rooz int, @mah_rooz int, @code_salmali int,
+    @code_estekhdam int, @morakhasiha nvarchar(4000), @code_salmali_entekhabi int) AS
+SELECT p.code_p, p.name_p + ' ' + p.family_p AS name_p, m.name_karkard,
+       SUM(CAST(a.rooz AS int)) AS mande_rooz, SUM(CAST(a.saat AS int)) AS mande_saat,
+       SUM(CAST(a.dagige AS int)) AS mande_dagige,
+       m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
+FROM dbo.p_av_morakhasie_avale_dore AS a
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
+WHERE a.salmali = @code_salmali
+  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikhe_rooz, @tarikhe_rooz) AS t
+        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy)
+GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
+GO
+
+-- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
+-- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
+-- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
+-- @code_g1/@code_k1 .. @code_g2/@code_k2.
+CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
+    @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
+    @code_g2 int, @code_k2 int) AS
+SELECT k.code_g, k.code_k, k.name_k,
+       (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
+       (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
+FROM dbo.kol_hasab AS k
+WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.code_b = @code_b AND k.code_da = @code_da AND k.code_dy = @code_dy
+  AND (@noe = 0 OR (k.code_g * 1000 + k.code_k >= @code_g1 * 1000 + @code_k1 AND k.code_g * 1000 + k.code_k <= @code_g2 * 1000 + @code_k2))
+GO
+
+-- Voucher totals per account up to @date (Shamsi yyyy/mm/dd), read by tafrig_bodje_9/10/11 joined on
+-- salmali, the account codes and the organisation codes. @Id is the caller's report scope; the
+-- company database holds one organisation, so it does not narrow anything here.
+CREATE FUNCTION [dbo].[sanad_jam] (@date char(10), @Id int) RETURNS table AS RETURN (
+SELECT sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
+       SUM(sanad2.mab_bad) AS mab_bad, SUM(sanad2.mab_bas) AS mab_bas,
+       sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy
+FROM dbo.sanad2 INNER JOIN dbo.sanad1 ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s
+     AND sanad1.code_a = sanad2.code_a AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_b = sanad2.code_b
+     AND sanad1.code_da = sanad2.code_da AND sanad1.code_dy = sanad2.code_dy
+WHERE sanad1.date_s <= @date
+GROUP BY sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
+         sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy)
+GO
+
+-- Pay results of month @sal/@mah for the village @code_da/@code_dy (payroll lists G_Frm_M_List*:
+-- olaviat, code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe and the
+-- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them; @olaviat > 0 keeps that
+-- calculation run only.
+CREATE FUNCTION [dbo].[p_M_Mohasebe_HogogShowKoliFu] (@code_da char(10), @code_dy nvarchar(50), @olaviat int, @sal int, @mah int)
+RETURNS table AS RETURN (
+SELECT h.olaviat, h.code_estakhdam, h.sal_jari, h.mah_jari, h.code_p, h.name_amalkar, h.magdar, h.noe_amalkar,
+       '1' AS Noe, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND h.name_amalkar <> N'معوقه' AND (@olaviat = 0 OR h.olaviat = @olaviat)
+UNION ALL
+SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.code_p, m.name_amalkar, m.magdar, m.noe_amalkar,
+       '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_M_Mohasebe_Moavage AS m
+WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND m.sal_jari = @sal AND m.mah_jari = @mah
+  AND (@olaviat = 0 OR m.olaviat = @olaviat))
+GO
+
+-- Arrears (moavage) paid in month @sal/@mah for the village @code_da/@code_dy (G_Frm_M_ListBime2).
+CREATE FUNCTION [dbo].[p_M_Mohasebe_Moavage_ShowFu] (@code_da char(10), @code_dy nvarchar(50), @olaviat int, @sal int, @mah int)
+RETURNS table AS RETURN (
+SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar,
+       m.magdar, m.noe_amalkar, '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_M_Mohasebe_Moavage AS m
+WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND m.sal_jari = @sal AND m.mah_jari = @mah
+  AND (@olaviat = 0 OR m.olaviat = @olaviat))
+GO
+
+-- Staff whose last salary decree up to @dat_payan puts them on medical or unpaid leave from a date up
+-- to @date_shoro (F_Frm_Ev_Etelaate_Mahane2 lists them beside personel_motabar_mahane).
+CREATE FUNCTION [dbo].[personel_motabar_mahaneMorakhsi] (@date_shoro char(10), @dat_payan char(10)) RETURNS table AS RETURN (
+SELECT s.code_p, s.name_k, s.olaviat, s.code_estekhdam, s.sh_hokm, s.name_p, s.family_p, s.date_ejra, s.date_sodor,
+       s.code_a, s.code_sh, s.code_b, s.code_da, s.code_dy
+FROM dbo.p_Ev_Ahkam_Moshakhasat_show AS s
+WHERE (s.vaziat = N'مرخصی پزشکی' OR s.vaziat = N'مرخصی بدون حقوق') AND s.date_ejra <= @date_shoro
+  AND s.olaviat = (SELECT MAX(o.olaviat) FROM dbo.p_Ev_Ahkam_Moshakhasat_show AS o WHERE o.code_p = s.code_p
+        AND o.code_a = s.code_a AND o.code_sh = s.code_sh AND o.code_b = s.code_b AND o.code_da = s.code_da
+        AND o.code_dy = s.code_dy AND o.date_ejra <= @dat_payan AND o.date_sodor <= @dat_payan))
+GO
+
+-- The chart of accounts of fiscal year @salmali (account pickers of Miritor:
+-- Form_entakhab_hasab_asli_vabaste12 filters code_g, salmali and the organisation codes).
+CREATE FUNCTION [dbo].[code_hasabF] (@salmali int, @code_dy nvarchar(50)) RETURNS table AS RETURN (
+SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.name_m, c.salmali, c.noe_vabaste,
+       c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
+FROM dbo.code_hasab AS c WHERE c.salmali = @salmali)
+GO
+
+-- Accounts of fiscal year @salmali with the subsidiary (vabaste) accounts linked to them
+-- (Form_sanad_ha1Del, mivirel's purchase request): code_hv/name_hv are the linked subgroup's code and
+-- name, code_groh/code_zirgroh its group and subgroup.
+CREATE FUNCTION [dbo].[Code_hasabAll] (@salmali int) RETURNS table AS RETURN (
+SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.salmali, e.code_groh, e.code_zirgroh,
+       z.code_m AS code_hv, z.name_m AS name_hv, c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
+FROM dbo.code_hasab AS c
+     INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.salmali = c.salmali AND e.code_g = c.code_g AND e.code_k = c.code_k
+        AND e.code_m = c.code_m AND e.code_t = c.code_t AND e.code_t2 = c.code_t2 AND e.code_a = c.code_a
+        AND e.code_sh = c.code_sh AND e.code_b = c.code_b AND e.code_da = c.code_da AND e.code_dy = c.code_dy
+     INNER JOIN dbo.zirgroh_vabaste AS z ON z.salmali = e.salmali AND z.code_groh = e.code_groh AND z.code_m = e.code_zirgroh
+        AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy
+WHERE c.salmali = @salmali)
+GO
+
