@@ -35,39 +35,6 @@ CREATE TABLE [dbo].[amzakonadegan] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_jam] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [mab_boje_p] numeric(18, 0) NULL,
-    [mab_boje_m] numeric(18, 0) NULL,
-    [mab_boje_motamem_p] numeric(18, 0) NULL,
-    [mab_boje_motamem] numeric(18, 0) NULL,
-    [SabtOs] nvarchar(50) NULL,
-    [SabtSh] int NULL,
-    [SabtBa] nvarchar(50) NULL,
-    [SabtDa] nvarchar(50) NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[Budget_Omrani_Amaliat] (
     [salmali] int NULL,
     [code_sh] char(10) NULL,
@@ -395,36 +362,21 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_manabetamin] (
 )
 GO
 
-CREATE TABLE [dbo].[Codeing_t2] (
-    [name_t2] nvarchar(200) NULL,
-    [CodeA] nvarchar(50) NULL,
-    [CodeSh] nvarchar(50) NULL,
-    [CodeB] nvarchar(50) NULL,
-    [CodeDa] nvarchar(50) NULL,
-    [CodeDy] int NULL,
-    [codeg] nvarchar(50) NULL,
-    [codek] nvarchar(50) NULL,
-    [CodeM] nvarchar(50) NULL,
-    [codet1] nvarchar(50) NULL,
-    [codet2] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[Coding] (
-    [CodeA] nvarchar(50) NULL,
-    [CodeSh] nvarchar(50) NULL,
-    [CodeB] nvarchar(50) NULL,
-    [CodeDa] nvarchar(50) NULL,
-    [CodeDy] int NULL,
+    [CodeA] char(10) NULL,
+    [CodeSh] char(10) NULL,
+    [CodeB] char(10) NULL,
+    [CodeDa] char(10) NULL,
+    [CodeDy] nvarchar(50) NULL,
     [salmali] int NULL,
-    [codeg] numeric(18, 0) NULL,
-    [codek] numeric(18, 0) NULL,
-    [CodeM] nvarchar(50) NULL,
+    [codeg] int NULL,
+    [codek] int NULL,
+    [CodeM] int NULL,
     [codet1] int NULL,
     [codet2] int NULL,
     [CodeH] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
-    [Sath] nvarchar(50) NULL,
+    [Sath] int NULL,
     [Sabt] bit NULL
 )
 GO
@@ -496,24 +448,6 @@ CREATE TABLE [dbo].[dehyari] (
 )
 GO
 
-CREATE TABLE [dbo].[dehyariShow] (
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_a] char(10) NULL,
-    [id] int NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [SabtDa] nvarchar(50) NULL,
-    [SabtBa] nvarchar(50) NULL,
-    [SabtSh] int NULL,
-    [name_a] nvarchar(200) NULL,
-    [name_sh] nvarchar(200) NULL,
-    [name_b] nvarchar(200) NULL,
-    [name_da] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[Ersal] (
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
@@ -543,25 +477,6 @@ CREATE TABLE [dbo].[ertabat_groh_vabaste] (
 )
 GO
 
-CREATE TABLE [dbo].[ertabat_groh_vabaste_show] (
-    [code_m] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_groh] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [ertabat] nvarchar(50) NULL,
-    [gofl] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[ertabat_zirgroh_vabaste] (
     [salmali] int NULL,
     [code_groh] int NULL,
@@ -586,30 +501,6 @@ CREATE TABLE [dbo].[ertabat_zirgroh_vabaste] (
     [DarsadMoharekat] nvarchar(50) NULL,
     [ShomareGroh] nvarchar(50) NULL,
     [AdamJarime] bit NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
-    [code_zirgroh] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_groh] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_v] nvarchar(50) NULL,
-    [ertabat] int NULL,
-    [code_m1] int NULL,
-    [code_m3] int NULL,
-    [name_groh] nvarchar(200) NULL,
-    [gofl] int NULL
 )
 GO
 
@@ -661,10 +552,6 @@ CREATE TABLE [dbo].[kol_hasab] (
     [code_dy] nvarchar(50) NULL,
     [code_boje] nvarchar(50) NULL,
     [DateSabt] nvarchar(10) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
-    [code_m] int NULL DEFAULT ((0)),
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0)),
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL
@@ -689,12 +576,11 @@ CREATE TABLE [dbo].[moein_hasab] (
     [noe_vabaste] int NULL DEFAULT ((0)),
     [code_boje] nvarchar(50) NULL,
     [DateSabt] nvarchar(10) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
     [Sagf] int NULL DEFAULT ((0)),
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
     [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
     [name_k] nvarchar(100) NULL
 )
 GO
@@ -1157,23 +1043,6 @@ CREATE TABLE [dbo].[sanad1] (
 )
 GO
 
-CREATE TABLE [dbo].[sanad1a] (
-    [salmali] int NULL,
-    [code_s] int NULL,
-    [date_s] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [taraz] bit NULL,
-    [sabt_m] bit NULL,
-    [sabt_g] bit NULL,
-    [sum_bad] numeric(18, 0) NULL,
-    [sum_bas] numeric(18, 0) NULL,
-    [ekhtalaf] numeric(18, 0) NULL,
-    [id] int NULL,
-    [noe] smallint NULL,
-    [code_sal] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[sanad2] (
     [salmali] int NULL,
     [code_s] int NULL,
@@ -1237,69 +1106,6 @@ CREATE TABLE [dbo].[sanad2] (
 )
 GO
 
-CREATE TABLE [dbo].[sanad2a] (
-    [salmali] int NULL,
-    [code_s] int NULL,
-    [r] int NULL,
-    [code_h] char(20) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_mh] int NULL,
-    [sharh_articl] nvarchar(500) NULL,
-    [mab_bad] numeric(15, 2) NULL,
-    [mab_bas] numeric(18, 0) NULL,
-    [code_h_m] char(20) NULL,
-    [name_h_m] char(100) NULL,
-    [sh_atf] int NULL,
-    [noe_atf] nvarchar(50) NULL,
-    [shomare] int NULL,
-    [dae_ch] char(10) NULL,
-    [code_hd] char(20) NULL,
-    [code_gd] int NULL,
-    [code_kd] int NULL,
-    [code_md] int NULL,
-    [code_td] int NULL,
-    [vagh] nvarchar(50) NULL,
-    [chek] bit NULL,
-    [sh_fish] nvarchar(50) NULL,
-    [code_t2d] int NULL,
-    [code_t2] int NULL,
-    [code_goroh] int NULL,
-    [code_zirgoroh] int NULL,
-    [code_goroh_d] int NULL,
-    [code_zirgoroh_d] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [name_t2] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h] nvarchar(50) NULL,
-    [name_h] nvarchar(200) NULL,
-    [Sabt] bit NULL,
-    [name_g] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[sharcat] (
     [name] nvarchar(200) NULL,
     [astan] nvarchar(50) NULL,
@@ -1344,9 +1150,6 @@ CREATE TABLE [dbo].[tafsili_hasab] (
     [DateSabt] nvarchar(10) NULL,
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0))
 )
 GO
@@ -1374,7 +1177,6 @@ CREATE TABLE [dbo].[tafsili_hasab2] (
     [DateSabt] nvarchar(10) NULL,
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0))
 )
 GO
@@ -1430,9 +1232,82 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [adamchapgovahi] int NULL DEFAULT ((0)),
     [PrintOragM] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
-    [Darsadkhak] nvarchar(50) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL
+    [Darsadkhak] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[boje_jam] (
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL,
+    [mab_boje_p] numeric(18, 0) NULL,
+    [mab_boje_m] numeric(18, 0) NULL,
+    [mab_boje_motamem_p] numeric(18, 0) NULL,
+    [mab_boje_motamem] numeric(18, 0) NULL,
+    [SabtOs] nvarchar(50) NULL,
+    [SabtSh] int NULL,
+    [SabtBa] nvarchar(50) NULL,
+    [SabtDa] nvarchar(50) NULL,
+    [SabtDy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Codeing_t2] (
+    [name_t2] nvarchar(200) NULL,
+    [CodeA] nvarchar(50) NULL,
+    [CodeSh] nvarchar(50) NULL,
+    [CodeB] nvarchar(50) NULL,
+    [CodeDa] nvarchar(50) NULL,
+    [CodeDy] int NULL,
+    [codeg] nvarchar(50) NULL,
+    [codek] nvarchar(50) NULL,
+    [CodeM] nvarchar(50) NULL,
+    [codet1] nvarchar(50) NULL,
+    [codet2] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [name_t2] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(200) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h] nvarchar(50) NULL,
+    [name_h] nvarchar(200) NULL,
+    [Sabt] bit NULL,
+    [name_g] nvarchar(200) NULL
 )
 GO
 
@@ -1443,5 +1318,43 @@ CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@date char(10),@Id int) AS
 GO
 
 CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@date char(10),@Id int) AS SELECT        dbo.budje_pishnahadi_daramad_show.code_g, dbo.budje_pishnahadi_daramad_show.code_k, dbo.budje_pishnahadi_daramad_show.code_m, dbo.budje_pishnahadi_daramad_show.code_t,  dbo.budje_pishnahadi_daramad_show.code_t2, dbo.budje_pishnahadi_daramad_show.code_hk, dbo.budje_pishnahadi_daramad_show.name_k, dbo.budje_pishnahadi_daramad_show.code_hm,    dbo.budje_pishnahadi_daramad_show.name_m, dbo.budje_pishnahadi_daramad_show.code_ht, dbo.budje_pishnahadi_daramad_show.name_t, dbo.budje_pishnahadi_daramad_show.code_h_t2,    dbo.budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) IS NOT NULL THEN round((sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) / 1000, 0)    ELSE 0 END AS jam_vosoli, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_p / 1000, 0)  ELSE 0 END AS mab_boje_p,    dbo.budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL    THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_m / 1000, 0)  ELSE 0 END AS mab_boje_m, dbo.budje_pishnahadi_daramad_show.sahm_jari_m,    CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem / 1000, 0)  ELSE 0 END AS mab_boje_motamem,    dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL     THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p / 1000, 0)  ELSE 0 END AS mab_boje_motamem_p, dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem_p,     dbo.budje_pishnahadi_daramad_show.SabtOs, dbo.budje_pishnahadi_daramad_show.SabtSh, dbo.budje_pishnahadi_daramad_show.SabtBa, dbo.budje_pishnahadi_daramad_show.SabtDa,     dbo.budje_pishnahadi_daramad_show.SabtDy, dbo.budje_pishnahadi_daramad_show.Sath, dbo.budje_pishnahadi_daramad_show.Id FROM            dbo.budje_pishnahadi_daramad_show LEFT OUTER JOIN    dbo.sanad_jam(@date, @Id) AS sanad_jam_1 ON dbo.budje_pishnahadi_daramad_show.Salmali = sanad_jam_1.salmali AND dbo.budje_pishnahadi_daramad_show.code_g = sanad_jam_1.code_g AND     dbo.budje_pishnahadi_daramad_show.code_k = sanad_jam_1.code_k AND dbo.budje_pishnahadi_daramad_show.code_m = sanad_jam_1.code_m AND     dbo.budje_pishnahadi_daramad_show.code_t = sanad_jam_1.code_t AND dbo.budje_pishnahadi_daramad_show.code_t2 = sanad_jam_1.code_t2 AND     dbo.budje_pishnahadi_daramad_show.code_a = sanad_jam_1.code_a AND dbo.budje_pishnahadi_daramad_show.code_sh = sanad_jam_1.code_sh AND    dbo.budje_pishnahadi_daramad_show.code_b = sanad_jam_1.code_b AND dbo.budje_pishnahadi_daramad_show.code_da = sanad_jam_1.code_da AND    dbo.budje_pishnahadi_daramad_show.code_dy = sanad_jam_1.code_dy AND  dbo.budje_pishnahadi_daramad_show.Id =@Id   WHERE        (dbo.budje_pishnahadi_daramad_show.Salmali = @sal) AND (dbo.budje_pishnahadi_daramad_show.code_g = '6') AND ( dbo.budje_pishnahadi_daramad_show.Id =@Id)
+GO
+
+-- Views the code reads but never creates or writes, written from their callers: the table
+-- the view shows (b) with the further columns the callers read, looked up where a table holds them.
+
+CREATE VIEW [dbo].[dehyariShow] AS
+SELECT b.*,
+       CAST(NULL AS smallint) AS [id],
+       CAST(NULL AS nvarchar(200)) AS [name_a],
+       (SELECT TOP (1) x.[name_b] FROM dbo.[dasta_chek] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_b],
+       CAST(NULL AS nvarchar(200)) AS [name_da],
+       CAST(NULL AS nvarchar(200)) AS [name_sh]
+FROM dbo.[dehyari] AS b
+GO
+
+CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+FROM dbo.[ertabat_groh_vabaste] AS b
+GO
+
+CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+FROM dbo.[ertabat_zirgroh_vabaste] AS b
+GO
+
+CREATE VIEW [dbo].[sanad1a] AS
+SELECT b.*
+FROM dbo.[sanad1] AS b
+GO
+
+CREATE VIEW [dbo].[sanad2a] AS
+SELECT b.*
+FROM dbo.[sanad2] AS b
 GO
 

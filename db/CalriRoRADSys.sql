@@ -15,27 +15,12 @@ CREATE TABLE [dbo].[bakhsh] (
 )
 GO
 
-CREATE TABLE [dbo].[bakhshshow] (
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL
-)
-GO
-
 CREATE TABLE [dbo].[dahastan] (
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [name_da] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[dahastanshow] (
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL
 )
 GO
 
@@ -91,16 +76,6 @@ CREATE TABLE [dbo].[dehyarientekab] (
 )
 GO
 
-CREATE TABLE [dbo].[dehyarientekabMaxSath] (
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[Ostan] (
     [name_a] nvarchar(200) NULL,
     [code_a] char(10) NULL
@@ -126,12 +101,6 @@ CREATE TABLE [dbo].[shahrastan] (
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [name_sh] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[shahrastanShow] (
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL
 )
 GO
 
@@ -238,5 +207,28 @@ GO
 CREATE TABLE [dbo].[vorod_tajmi] (
     [code] numeric(18, 0) NULL
 )
+GO
+
+-- Views the code reads but never creates or writes, written from their callers: the table
+-- the view shows (b) with the further columns the callers read, looked up where a table holds them.
+
+CREATE VIEW [dbo].[bakhshshow] AS
+SELECT b.*
+FROM dbo.[bakhsh] AS b
+GO
+
+CREATE VIEW [dbo].[dahastanshow] AS
+SELECT b.*
+FROM dbo.[dahastan] AS b
+GO
+
+CREATE VIEW [dbo].[dehyarientekabMaxSath] AS
+SELECT b.*
+FROM dbo.[dehyarientekab] AS b
+GO
+
+CREATE VIEW [dbo].[shahrastanShow] AS
+SELECT b.*
+FROM dbo.[shahrastan] AS b
 GO
 

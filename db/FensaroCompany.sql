@@ -34,19 +34,6 @@ CREATE TABLE [dbo].[AddressAll] (
 )
 GO
 
-CREATE TABLE [dbo].[AddressAllShow] (
-    [ShMeli] nvarchar(50) NULL,
-    [name_shahr] nvarchar(200) NULL,
-    [Address] nvarchar(500) NULL,
-    [CodePosti] nvarchar(50) NULL,
-    [tel] nvarchar(50) NULL,
-    [Mobile] nvarchar(50) NULL,
-    [email] nvarchar(50) NULL,
-    [v1] nvarchar(50) NULL,
-    [v2] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[amzakonadegan] (
     [code] numeric(18, 0) NULL,
     [amzakonade] nvarchar(20) NULL,
@@ -62,22 +49,6 @@ CREATE TABLE [dbo].[amzakonadegan] (
     [AsKarbar] nvarchar(50) NULL,
     [AsEmza] nvarchar(50) NULL,
     [amza] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[arzesh_seting] (
-    [malyat] nvarchar(50) NULL,
-    [Avarez] smallint NULL,
-    [date_as] nvarchar(10) NULL,
-    [date_ta] nvarchar(10) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code] numeric(18, 0) NULL,
-    [Arzesh] bit NULL,
-    [Takhfif] numeric(15, 2) NULL
 )
 GO
 
@@ -139,39 +110,6 @@ CREATE TABLE [dbo].[boje_a] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_jam] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [mab_boje_p] numeric(18, 0) NULL,
-    [mab_boje_m] numeric(18, 0) NULL,
-    [mab_boje_motamem_p] numeric(18, 0) NULL,
-    [mab_boje_motamem] numeric(18, 0) NULL,
-    [SabtOs] nvarchar(50) NULL,
-    [SabtSh] int NULL,
-    [SabtBa] nvarchar(50) NULL,
-    [SabtDa] nvarchar(50) NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[boje_kol] (
     [sum_mande] numeric(18, 0) NULL,
     [code_t2] int NULL,
@@ -214,50 +152,6 @@ CREATE TABLE [dbo].[Budget_Omrani_Vahed] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [DateSabt] nvarchar(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_e] numeric(18, 0) NULL,
-    [mab_mosavab_e] numeric(18, 0) NULL,
-    [mab_motamem_p_e] numeric(18, 0) NULL,
-    [mab_motamem_e] numeric(18, 0) NULL,
-    [code_t2] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_rostaye] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_r] numeric(18, 0) NULL,
-    [mab_mosavab_r] numeric(18, 0) NULL,
-    [mab_motamem_p_r] numeric(18, 0) NULL,
-    [mab_motamem_r] numeric(18, 0) NULL,
-    [code_t2] int NULL
 )
 GO
 
@@ -350,16 +244,6 @@ CREATE TABLE [dbo].[budje_pishnahadi_daramad] (
     [sahm_jarie_motamem_p] float NULL DEFAULT ((0)),
     [DateSabt] nvarchar(10) NULL,
     [MR5] float NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[budje_pishnahadi_daramad_sh] (
-    [sahm_jari] float NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL
 )
 GO
 
@@ -546,47 +430,6 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_amaliatproge] (
 )
 GO
 
-CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_amaliatproge_show] (
-    [pi_name_amaliat] nvarchar(200) NULL,
-    [pi_name_vahed] nvarchar(200) NULL,
-    [ms_name_amaliat] nvarchar(200) NULL,
-    [ms_name_vahed] nvarchar(200) NULL,
-    [mt_name_amaliat] nvarchar(200) NULL,
-    [mt_name_vahed] nvarchar(200) NULL,
-    [pi_amaliat] nvarchar(50) NULL,
-    [pi_vahed] nvarchar(50) NULL,
-    [pi_magdar] numeric(18, 0) NULL,
-    [pi_hazinevahed] numeric(18, 0) NULL,
-    [pi_dalayel] nvarchar(50) NULL,
-    [ms_amaliat] nvarchar(50) NULL,
-    [ms_vahed] nvarchar(50) NULL,
-    [ms_magdar] numeric(18, 0) NULL,
-    [ms_hazinevahed] numeric(18, 0) NULL,
-    [ms_dalayel] nvarchar(50) NULL,
-    [mt_amaliat] nvarchar(50) NULL,
-    [mt_vahed] nvarchar(50) NULL,
-    [mt_magdar] numeric(18, 0) NULL,
-    [mt_hazinevahed] numeric(18, 0) NULL,
-    [mt_dalayel] nvarchar(50) NULL,
-    [p_mt_amaliat] nvarchar(50) NULL,
-    [p_mt_vahed] nvarchar(50) NULL,
-    [p_mt_magdar] numeric(18, 0) NULL,
-    [p_mt_hazinevahed] numeric(18, 0) NULL,
-    [p_mt_dalayel] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_manabetamin] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -611,89 +454,21 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_manabetamin] (
 )
 GO
 
-CREATE TABLE [dbo].[chap_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_avaldore_show] (
-    [code_g_daramad_r] nvarchar(50) NULL,
-    [code_k_daramad_r] nvarchar(50) NULL,
-    [code_m_daramad_r] nvarchar(50) NULL,
-    [code_t_daramad_r] nvarchar(50) NULL,
-    [code_t2_daramad_r] nvarchar(50) NULL,
-    [code_h_daramad_r] nvarchar(50) NULL,
-    [name_h_daramad_r] nvarchar(200) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[code_hasab] (
-    [code_h] char(20) NULL,
-    [code_g] int NULL,
-    [salmali] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [name_m] nvarchar(50) NULL,
-    [Bank_name] nvarchar(50) NULL,
-    [RCode] float NULL,
-    [noe_vabaste] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[code_hasabvabaste] (
-    [code_groh] int NULL,
-    [code_m] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [name_h] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [code_h] char(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [gofl] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[Coding] (
-    [CodeA] nvarchar(50) NULL,
-    [CodeSh] nvarchar(50) NULL,
-    [CodeB] nvarchar(50) NULL,
-    [CodeDa] nvarchar(50) NULL,
-    [CodeDy] int NULL,
+    [CodeA] char(10) NULL,
+    [CodeSh] char(10) NULL,
+    [CodeB] char(10) NULL,
+    [CodeDa] char(10) NULL,
+    [CodeDy] nvarchar(50) NULL,
     [salmali] int NULL,
-    [codeg] numeric(18, 0) NULL,
-    [codek] numeric(18, 0) NULL,
-    [CodeM] nvarchar(50) NULL,
+    [codeg] int NULL,
+    [codek] int NULL,
+    [CodeM] int NULL,
     [codet1] int NULL,
     [codet2] int NULL,
     [CodeH] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
-    [Sath] nvarchar(50) NULL,
+    [Sath] int NULL,
     [Sabt] bit NULL
 )
 GO
@@ -706,18 +481,6 @@ CREATE TABLE [dbo].[d_bigani] (
 )
 GO
 
-CREATE TABLE [dbo].[d_bigani_name_varde] (
-    [id_bigani] int NULL,
-    [code] numeric(18, 0) NULL,
-    [code_name] nvarchar(200) NULL,
-    [code_karbar] numeric(18, 0) NULL,
-    [date_b] nvarchar(10) NULL,
-    [code_dabirkhane] nvarchar(50) NULL,
-    [code_dore] nvarchar(50) NULL,
-    [sh_sabt] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[d_chart] (
     [id] int NULL,
     [onvan] nvarchar(50) NULL,
@@ -726,51 +489,6 @@ CREATE TABLE [dbo].[d_chart] (
     [Sath] nvarchar(50) NULL,
     [shomare] int NULL,
     [flag] bit NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[d_erja_name] (
-    [code_erja] nvarchar(50) NULL,
-    [mohlat_agdam] nvarchar(50) NULL,
-    [sharh_arja] nvarchar(500) NULL,
-    [date_erja] nvarchar(10) NULL,
-    [time_erja] nvarchar(50) NULL,
-    [code_dore] nvarchar(50) NULL,
-    [code_dabirkhane] nvarchar(50) NULL,
-    [code_karbar] numeric(18, 0) NULL
-)
-GO
-
-CREATE TABLE [dbo].[d_erja_name_ashkhas] (
-    [code_karbar] numeric(18, 0) NULL,
-    [code_shakhs] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[d_girandagan_namevarde] (
-    [code_girande] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[d_kartable_namevarde] (
-    [code_erjakonande] nvarchar(50) NULL,
-    [code_dayaftkonande] nvarchar(50) NULL,
-    [sh_sabt] int NULL,
-    [code] numeric(18, 0) NULL,
-    [id] int NULL,
-    [noe] smallint NULL,
-    [tayid] nvarchar(50) NULL,
-    [moshahede] nvarchar(50) NULL,
-    [code_dabirkhane] nvarchar(50) NULL,
-    [code_dore] nvarchar(50) NULL,
-    [noe_erja] nvarchar(50) NULL,
-    [date_agdam] nvarchar(10) NULL,
-    [zaman_agdam] nvarchar(50) NULL,
-    [sharh_agdam] nvarchar(500) NULL,
-    [shomare_pasokh] nvarchar(50) NULL,
-    [Emza] int NULL,
-    [code_erja] nvarchar(50) NULL,
-    [NoeName] int NULL
 )
 GO
 
@@ -842,66 +560,9 @@ CREATE TABLE [dbo].[d_olgo_name] (
 )
 GO
 
-CREATE TABLE [dbo].[d_shakhs_daronsazmani_show] (
-    [name_k] nvarchar(100) NULL,
-    [onvan] nvarchar(50) NULL,
-    [code_sh] char(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[d_shakhse_daron_boron_sazmani] (
-    [name_k] nvarchar(100) NULL,
-    [noe_indax] nvarchar(50) NULL,
-    [code_sh] char(10) NULL,
-    [noe] smallint NULL
-)
-GO
-
 CREATE TABLE [dbo].[d_tanzimat] (
     [name_daryafty_sayer] int NULL,
     [name_ersaliy_sayer] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[d_vorod_show] (
-    [code_p] nvarchar(20) NULL,
-    [name_p] nvarchar(250) NULL,
-    [name] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftar_asnad_daryaftani_show_max_bank] (
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [vaziat] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [r] int NULL,
-    [name_h_bank] nvarchar(200) NULL,
-    [name_vabste_hesabentazami] nvarchar(200) NULL,
-    [date_daryaft] nvarchar(10) NULL,
-    [name_bank_shobe] nvarchar(200) NULL,
-    [date_chek_asli] nvarchar(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftar_atabarat] (
-    [code_s] smallint NULL,
-    [r] smallint NULL,
-    [sabt_m] bit NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -1005,17 +666,6 @@ CREATE TABLE [dbo].[daramad_daramad] (
 )
 GO
 
-CREATE TABLE [dbo].[daramad_show] (
-    [code_d] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[daryaft1] (
     [salmali] int NULL,
     [code_d] int NULL,
@@ -1072,58 +722,6 @@ CREATE TABLE [dbo].[daryaft1] (
     [code_pay] nvarchar(50) NULL,
     [code_dar] nvarchar(50) NULL,
     [sh_fish] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daryaft1_show] (
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sanad] nchar(10) NULL,
-    [falag] char(1) NULL,
-    [nagde] nvarchar(50) NULL,
-    [code_g_daryaftkonande] nvarchar(50) NULL,
-    [code_k_daryaftkonande] nvarchar(50) NULL,
-    [code_m_daryaftkonande] nvarchar(50) NULL,
-    [code_t_daryaftkonande] nvarchar(50) NULL,
-    [code_t2_daryaftkonande] nvarchar(50) NULL,
-    [code_gv_daryaftkonande] nvarchar(50) NULL,
-    [code_zv_daryaftkonande] nvarchar(50) NULL,
-    [code_h_daryaftkonande] nvarchar(50) NULL,
-    [name_daryaftkonande] nvarchar(200) NULL,
-    [code_h_zv_daryaftkonande] nvarchar(50) NULL,
-    [name_zv_daryaftkonande] nvarchar(200) NULL,
-    [code_g_daramad] nvarchar(50) NULL,
-    [code_k_daramad] nvarchar(50) NULL,
-    [code_m_daramad] nvarchar(50) NULL,
-    [code_t_daramad] nvarchar(50) NULL,
-    [code_t2_daramad] nvarchar(50) NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [code_h_daramad] nvarchar(50) NULL,
-    [name_daramad] nvarchar(200) NULL,
-    [code_h_zv_daramad] nvarchar(50) NULL,
-    [name_zv_daramad] nvarchar(200) NULL,
-    [mablag_nagd] nvarchar(50) NULL,
-    [sh_phish] nvarchar(50) NULL,
-    [shomare_parvand1] nvarchar(50) NULL,
-    [shomarePlak] nvarchar(50) NULL,
-    [date_fish] nvarchar(10) NULL,
-    [kolbadahi] nvarchar(50) NULL,
-    [tasgit] nvarchar(50) NULL,
-    [sh_phish1] nvarchar(50) NULL,
-    [date_fish1] nvarchar(10) NULL,
-    [sh_phish2] nvarchar(50) NULL,
-    [date_fish2] nvarchar(10) NULL,
-    [sh_phish3] nvarchar(50) NULL,
-    [date_fish3] nvarchar(10) NULL,
-    [babat] nvarchar(50) NULL,
-    [code_d] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -1239,19 +837,6 @@ CREATE TABLE [dbo].[daryaft2tarikhtagir] (
 )
 GO
 
-CREATE TABLE [dbo].[daryaft2tarikhtagir_show_max] (
-    [datetavafogi] nvarchar(10) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_d] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[daryaft3] (
     [r] int NULL,
     [salmali] int NULL,
@@ -1285,78 +870,6 @@ CREATE TABLE [dbo].[daryaft_daramad] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [tavizcode99] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[daryaft_show] (
-    [code_g_daramad_r] int NULL,
-    [code_k_daramad_r] nvarchar(50) NULL,
-    [code_m_daramad_r] nvarchar(50) NULL,
-    [code_t_daramad_r] nvarchar(50) NULL,
-    [code_t2_daramad_r] nvarchar(50) NULL,
-    [code_h_daramad_r] nvarchar(50) NULL,
-    [name_h_daramad_r] nvarchar(200) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [datetavafogi] nvarchar(10) NULL,
-    [code_d] int NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_g_h_a] int NULL,
-    [code_g_t_a] int NULL,
-    [code_bank_shobe] int NULL,
-    [noe_chek] nvarchar(50) NULL,
-    [noe_chekA] nvarchar(50) NULL,
-    [mablag_chek_daramad_r] nvarchar(50) NULL,
-    [r] int NULL,
-    [name_bank_shobe] nvarchar(200) NULL,
-    [code_k_h_a] nvarchar(50) NULL,
-    [code_m_h_a] nvarchar(50) NULL,
-    [code_t_h_a] nvarchar(50) NULL,
-    [code_t2_h_a] nvarchar(50) NULL,
-    [code_gv_h_a] nvarchar(50) NULL,
-    [code_zv_h_a] nvarchar(50) NULL,
-    [code_h_h_a] nvarchar(50) NULL,
-    [name_h_h_a] nvarchar(200) NULL,
-    [code_h_zv_h_a] nvarchar(50) NULL,
-    [name_h_zv_h_a] nvarchar(200) NULL,
-    [code_k_t_a] nvarchar(50) NULL,
-    [code_m_t_a] nvarchar(50) NULL,
-    [code_t_t_a] nvarchar(50) NULL,
-    [code_t2_t_a] nvarchar(50) NULL,
-    [code_gv_t_a] nvarchar(50) NULL,
-    [code_zv_t_a] nvarchar(50) NULL,
-    [code_h_t_a] nvarchar(50) NULL,
-    [name_h_t_a] nvarchar(200) NULL,
-    [code_h_zv_t_a] nvarchar(50) NULL,
-    [name_h_zv_t_a] nvarchar(200) NULL,
-    [shomare_parvand] nvarchar(50) NULL,
-    [saheb_chek] nvarchar(50) NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [SharhChek] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daryaftmaliprint] (
-    [noe] smallint NULL,
-    [code_d] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [salmali] int NULL
 )
 GO
 
@@ -1402,16 +915,6 @@ CREATE TABLE [dbo].[dasta_chek] (
 )
 GO
 
-CREATE TABLE [dbo].[DatstrasiHesab] (
-    [code_k] int NULL,
-    [IdKarbar] int NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[dehyari] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
@@ -1448,32 +951,6 @@ CREATE TABLE [dbo].[dehyari] (
 )
 GO
 
-CREATE TABLE [dbo].[dg_nagde_vagozari_daryafty_bank_show] (
-    [code_d] int NULL,
-    [r_d] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[dg_vosol_bargashti_show] (
-    [id] int NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[ertabat_groh_vabaste] (
     [salmali] int NULL,
     [code_groh] int NULL,
@@ -1489,25 +966,6 @@ CREATE TABLE [dbo].[ertabat_groh_vabaste] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[ertabat_groh_vabaste_show] (
-    [code_m] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_groh] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [ertabat] nvarchar(50) NULL,
-    [gofl] int NULL
 )
 GO
 
@@ -1571,30 +1029,6 @@ CREATE TABLE [dbo].[ertabat_zirgroh_vabaste] (
 )
 GO
 
-CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
-    [code_zirgroh] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_groh] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_v] nvarchar(50) NULL,
-    [ertabat] int NULL,
-    [code_m1] int NULL,
-    [code_m3] int NULL,
-    [name_groh] nvarchar(200) NULL,
-    [gofl] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[Fish] (
     [id] int NULL,
     [salmali] int NULL,
@@ -1629,25 +1063,6 @@ CREATE TABLE [dbo].[FishDaramad] (
 )
 GO
 
-CREATE TABLE [dbo].[FishShow] (
-    [MablageFish] nvarchar(50) NULL,
-    [ShomareFish] nvarchar(50) NULL,
-    [code_gb] int NULL,
-    [code_kb] int NULL,
-    [code_mb] int NULL,
-    [code_tb] int NULL,
-    [code_t2b] int NULL,
-    [code_hb] nvarchar(50) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[g_karbaran] (
     [code_k] int NULL,
     [name_k] nvarchar(100) NULL,
@@ -1664,13 +1079,6 @@ CREATE TABLE [dbo].[g_karbaran] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[GimatGathe] (
-    [IdGa] int NULL,
-    [GimatGA] nvarchar(50) NULL,
-    [IdGo] int NULL
 )
 GO
 
@@ -1832,19 +1240,9 @@ CREATE TABLE [dbo].[kol_hasab] (
     [code_dy] nvarchar(50) NULL,
     [code_boje] nvarchar(50) NULL,
     [DateSabt] nvarchar(10) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
-    [code_m] int NULL DEFAULT ((0)),
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0)),
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[kol_hasab_a] (
-    [code_g] int NULL,
-    [code_k] int NULL
 )
 GO
 
@@ -1882,12 +1280,11 @@ CREATE TABLE [dbo].[moein_hasab] (
     [noe_vabaste] int NULL DEFAULT ((0)),
     [code_boje] nvarchar(50) NULL,
     [DateSabt] nvarchar(10) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
     [Sagf] int NULL DEFAULT ((0)),
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
     [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
     [name_k] nvarchar(100) NULL
 )
 GO
@@ -1964,35 +1361,6 @@ CREATE TABLE [dbo].[moshakhasat_bank] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [ShSheba] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[moshakhasat_bank_show] (
-    [shomare_hesab] nvarchar(50) NULL,
-    [name_hesab] nvarchar(200) NULL,
-    [adress] nvarchar(500) NULL,
-    [tel] nvarchar(50) NULL,
-    [noe_hasab] nvarchar(50) NULL,
-    [format_chap_chek] int NULL,
-    [chek] bit NULL,
-    [fax] nvarchar(50) NULL,
-    [code_b] char(10) NULL,
-    [code_shobe] nvarchar(50) NULL,
-    [code_sh] char(10) NULL,
-    [name] nvarchar(200) NULL,
-    [name_b] nvarchar(200) NULL,
-    [ShSheba] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [Expr1] nvarchar(50) NULL,
-    [Expr2] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -2115,56 +1483,6 @@ CREATE TABLE [dbo].[nagde_vagozari_bank] (
 )
 GO
 
-CREATE TABLE [dbo].[nagde_vagozari_bank_max] (
-    [code_g_daramad] nvarchar(50) NULL,
-    [code_k_daramad] nvarchar(50) NULL,
-    [code_m_daramad] nvarchar(50) NULL,
-    [code_t_daramad] nvarchar(50) NULL,
-    [code_t2_daramad] nvarchar(50) NULL,
-    [code_h_daramd] nvarchar(50) NULL,
-    [name_h_daramad] nvarchar(200) NULL,
-    [code_g_bankr] nvarchar(50) NULL,
-    [code_k_bankr] nvarchar(50) NULL,
-    [code_m_bankr] nvarchar(50) NULL,
-    [code_t_bankr] nvarchar(50) NULL,
-    [code_t2_bankr] nvarchar(50) NULL,
-    [code_h_bank] nvarchar(50) NULL,
-    [name_h_bank] nvarchar(200) NULL,
-    [id_r] int NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [salmali] int NULL,
-    [id] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[nagde_vagozari_bank_show] (
-    [code_g_bankr] nvarchar(50) NULL,
-    [code_k_bankr] nvarchar(50) NULL,
-    [code_m_bankr] nvarchar(50) NULL,
-    [code_t_bankr] nvarchar(50) NULL,
-    [code_t2_bankr] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id_r] int NULL,
-    [id] int NULL,
-    [noe_form] int NULL,
-    [code] numeric(18, 0) NULL,
-    [code_h_daramd] nvarchar(50) NULL,
-    [name_h_daramad] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[nagde_vagozari_daryafty1] (
     [salmali] int NULL,
     [code] numeric(18, 0) NULL,
@@ -2185,32 +1503,6 @@ CREATE TABLE [dbo].[nagde_vagozari_daryafty1] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [code_s] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[nagde_vagozari_daryafty1_show] (
-    [code] numeric(18, 0) NULL,
-    [Date] char(10) NULL,
-    [code_s] int NULL,
-    [nagde] nvarchar(50) NULL,
-    [code_gb] int NULL,
-    [code_kb] int NULL,
-    [code_mb] int NULL,
-    [code_tb] int NULL,
-    [code_t2b] int NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [flag] bit NULL,
-    [code_hb] nvarchar(50) NULL,
-    [name_hb] nvarchar(200) NULL,
-    [sal] int NULL,
-    [mah] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -2240,25 +1532,6 @@ CREATE TABLE [dbo].[nagde_vagozari_daryafty2] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[nagde_vagozari_daryafty_show] (
-    [nagde] bit NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [code] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_gb] int NULL,
-    [code_kb] int NULL,
-    [code_mb] int NULL,
-    [code_tb] int NULL,
-    [code_t2b] int NULL,
-    [id] int NULL
 )
 GO
 
@@ -2321,29 +1594,6 @@ CREATE TABLE [dbo].[p_As_Pardakht_alalhasab] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [flag] bit NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_As_Pardakht_alalhasab_show] (
-    [mabalg_joze] numeric(18, 0) NULL,
-    [code_p] nvarchar(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code] numeric(18, 0) NULL,
-    [sal] int NULL,
-    [mah] int NULL,
-    [name_p] nvarchar(250) NULL,
-    [family_p] nvarchar(50) NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL
 )
 GO
 
@@ -2539,15 +1789,6 @@ CREATE TABLE [dbo].[p_av_moarefi_Eydi] (
 )
 GO
 
-CREATE TABLE [dbo].[p_av_moarefi_eydi_show] (
-    [olaviat] nvarchar(50) NULL,
-    [name_Eydi] nvarchar(200) NULL,
-    [noe_Eydi] nvarchar(50) NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_av_moarefi_kosorat] (
     [name_kosorat] nvarchar(200) NULL,
     [noe_kosorat] nvarchar(50) NULL,
@@ -2607,11 +1848,6 @@ CREATE TABLE [dbo].[p_av_moarefi_mazaya] (
 )
 GO
 
-CREATE TABLE [dbo].[p_av_moarefi_mazaya_show] (
-    [noe_pay] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_av_moarefi_morakhasi] (
     [code_morakhasi] int NULL,
     [name_karkard] nvarchar(200) NULL,
@@ -2626,20 +1862,6 @@ CREATE TABLE [dbo].[p_av_moarefi_morakhasi] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_av_moarefi_morakhasi_show] (
-    [sale_ejra_karkard] nvarchar(50) NULL,
-    [mahe_ejra_karkard] nvarchar(50) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [mabna] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [noe_estekhdam] nvarchar(50) NULL,
-    [noe_morakhasi] nvarchar(50) NULL,
-    [megyas] nvarchar(50) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [code_makhfi_karkard] nvarchar(50) NULL
 )
 GO
 
@@ -2659,15 +1881,6 @@ CREATE TABLE [dbo].[p_av_moarefi_Sanavat] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_av_moarefi_Sanavat_show] (
-    [olaviat] nvarchar(50) NULL,
-    [name_Sanavat] nvarchar(200) NULL,
-    [noe_Sanavat] nvarchar(50) NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL
 )
 GO
 
@@ -2715,16 +1928,6 @@ CREATE TABLE [dbo].[p_av_moarefi_vam] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_av_moarefi_vam_show] (
-    [olaviat] nvarchar(50) NULL,
-    [name_vam] nvarchar(150) NULL,
-    [noe_vam] nvarchar(50) NULL,
-    [code_sazeman] nvarchar(50) NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL
 )
 GO
 
@@ -3054,31 +2257,6 @@ CREATE TABLE [dbo].[p_bank] (
 )
 GO
 
-CREATE TABLE [dbo].[p_bank_show] (
-    [shomare_hesab] nvarchar(50) NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_bank] nvarchar(50) NULL,
-    [name_sazeman] nvarchar(200) NULL,
-    [shomare_shobe] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [telphone] nvarchar(50) NULL,
-    [code_sazeman] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_darsade_bazneshastegi] (
     [tarikh_ejra] nvarchar(10) NULL,
     [sahme_karfarma] nvarchar(50) NULL,
@@ -3139,27 +2317,6 @@ CREATE TABLE [dbo].[p_ep_Bank] (
     [NoeHesab] nvarchar(50) NULL,
     [ShSheba] nvarchar(50) NULL,
     [id] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_ep_bank_show] (
-    [shomare_hesab] nvarchar(50) NULL,
-    [tarikh_ejra] nvarchar(10) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [NoeHesab] nvarchar(50) NULL,
-    [geyre_faal] bit NULL,
-    [code_sazeman] nvarchar(50) NULL,
-    [name_sazeman] nvarchar(200) NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [shomare_shobe] nvarchar(50) NULL,
-    [Pasandaz] nvarchar(50) NULL,
-    [id] int NULL,
-    [ShSheba] nvarchar(50) NULL
 )
 GO
 
@@ -3331,24 +2488,6 @@ CREATE TABLE [dbo].[p_ep_maliat] (
 )
 GO
 
-CREATE TABLE [dbo].[p_ep_maliat_show] (
-    [tarikh_ejra] nvarchar(10) NULL,
-    [code_raste] nvarchar(50) NULL,
-    [vaziat_moafiat] nvarchar(50) NULL,
-    [name_raste] nvarchar(200) NULL,
-    [code_p] nvarchar(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [maskan] nvarchar(50) NULL,
-    [otomobil] nvarchar(50) NULL,
-    [darsad_maskan] nvarchar(50) NULL,
-    [darsad_otomobil] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_ep_sabege] (
     [code_p] nvarchar(20) NULL,
     [code_sabege] nvarchar(50) NULL,
@@ -3368,28 +2507,6 @@ CREATE TABLE [dbo].[p_ep_sabege] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_ep_sabege_datagrid_show] (
-    [code_sabege] nvarchar(50) NULL,
-    [mahale_kar] nvarchar(50) NULL,
-    [name_post] nvarchar(200) NULL,
-    [tarikh_shoro] nvarchar(10) NULL,
-    [tarikh_khateme] nvarchar(10) NULL,
-    [elate_khateme] nvarchar(50) NULL,
-    [sabege_kar] nvarchar(50) NULL,
-    [sabege_bime] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id_post] int NULL,
-    [tel1] nvarchar(50) NULL,
-    [tel2] nvarchar(50) NULL,
-    [adres] nvarchar(500) NULL
 )
 GO
 
@@ -3435,29 +2552,6 @@ CREATE TABLE [dbo].[p_ep_tahsilat] (
 )
 GO
 
-CREATE TABLE [dbo].[p_ep_tahsilat_show] (
-    [name_madrak] nvarchar(200) NULL,
-    [balatarin] int NULL,
-    [code_p] nvarchar(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [name_reshte] nvarchar(200) NULL,
-    [code_tahsil] nvarchar(50) NULL,
-    [tarikh_akhz] nvarchar(10) NULL,
-    [name_shahr] nvarchar(200) NULL,
-    [name_mahale_tahsil] nvarchar(200) NULL,
-    [tozihat] nvarchar(200) NULL,
-    [code_madrak] nvarchar(50) NULL,
-    [code_reshte] nvarchar(50) NULL,
-    [code_keshvar] nvarchar(50) NULL,
-    [code_ostan] nvarchar(50) NULL,
-    [code_shahr] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_estekhdam] (
     [code_estekhdam] int NULL,
     [noe_estekhdam] nvarchar(50) NULL,
@@ -3491,54 +2585,6 @@ CREATE TABLE [dbo].[p_estekhdam] (
     [code_dy] nvarchar(50) NULL,
     [NoeEstekhdamAsli] nvarchar(50) NULL,
     [SabtSanad] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_estekhdamShow] (
-    [shomare_parvande] nvarchar(50) NULL,
-    [shomare_shobe_daraye] nvarchar(50) NULL,
-    [name_shobe_daraye] nvarchar(200) NULL,
-    [code_gorohe_maliati] nvarchar(50) NULL,
-    [name_gorohe_maliati] nvarchar(200) NULL,
-    [code_kargah] nvarchar(50) NULL,
-    [shomare_shobe_taminajtamai] nvarchar(50) NULL,
-    [name_shobe_taminajtamai] nvarchar(200) NULL,
-    [shomare_bimetaminejtemai] nvarchar(50) NULL,
-    [code_bimedarmani] nvarchar(50) NULL,
-    [code_shobe_bimedarmani] nvarchar(50) NULL,
-    [name_shobe_bimedarmani] nvarchar(200) NULL,
-    [shomare_bimedarmani] nvarchar(50) NULL,
-    [code_bimebazneshastagi] nvarchar(50) NULL,
-    [shomare_shobe_bimebazneshastagi] nvarchar(50) NULL,
-    [name_shobe_bimebazneshastagi] nvarchar(200) NULL,
-    [shomare_bimebazneshastagi] nvarchar(50) NULL,
-    [code_bimedana] nvarchar(50) NULL,
-    [shomare_shobe_bimedana] nvarchar(50) NULL,
-    [name_shobe_bimedana] nvarchar(200) NULL,
-    [shomare_bimedana] nvarchar(50) NULL,
-    [code_bimealborz] nvarchar(50) NULL,
-    [shomare_shobe_bimealborz] nvarchar(50) NULL,
-    [name_shobe_bimealborz] nvarchar(200) NULL,
-    [shomare_bimealborz] nvarchar(50) NULL,
-    [Sabt] bit NULL,
-    [flag] bit NULL,
-    [chek_taminejtemai] nvarchar(50) NULL,
-    [chek_bimedarmani] nvarchar(50) NULL,
-    [chek_bimebazneshastagi] nvarchar(50) NULL,
-    [chek_darayi] nvarchar(50) NULL,
-    [chek_takmili] nvarchar(50) NULL,
-    [chek_omr] nvarchar(50) NULL,
-    [mafiattakmili] nvarchar(50) NULL,
-    [mafiatomr] nvarchar(50) NULL,
-    [noe_estekhdam] nvarchar(50) NULL,
-    [mabnaye_mohasebe] nvarchar(50) NULL,
-    [NoeEstekhdamAsli] nvarchar(50) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -3577,41 +2623,6 @@ CREATE TABLE [dbo].[p_etelaate_maliat] (
 )
 GO
 
-CREATE TABLE [dbo].[p_etelaate_maliat_show] (
-    [code_etelaat] nvarchar(50) NULL,
-    [shomare_parvande] nvarchar(50) NULL,
-    [shomare_shobe] nvarchar(50) NULL,
-    [name_moadi] nvarchar(200) NULL,
-    [TIN_codemeli] nvarchar(50) NULL,
-    [code_vahede_maliati] nvarchar(50) NULL,
-    [famili_1] nvarchar(50) NULL,
-    [geyre_faal] bit NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sabt] bit NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [noe_moadi1] nvarchar(50) NULL,
-    [noe_moadi2] nvarchar(50) NULL,
-    [code_sazeman] nvarchar(50) NULL,
-    [nam] nvarchar(50) NULL,
-    [famili_sherkat] nvarchar(50) NULL,
-    [name_edare_kol] nvarchar(200) NULL,
-    [code_posti] nvarchar(50) NULL,
-    [tel] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL,
-    [code_meli_1] nvarchar(50) NULL,
-    [nam_1] nvarchar(200) NULL,
-    [semat_1] nvarchar(50) NULL,
-    [code_meli_2] nvarchar(50) NULL,
-    [nam_2] nvarchar(200) NULL,
-    [famili_2] nvarchar(50) NULL,
-    [semat_2] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_etlate_persnel] (
     [code_p] nvarchar(50) NULL,
     [name_p] nvarchar(250) NULL,
@@ -3644,39 +2655,6 @@ CREATE TABLE [dbo].[p_etlate_persnel] (
     [DateG_fal] nvarchar(10) NULL,
     [UserName] nvarchar(200) NULL,
     [Pas] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_etlate_persnel_show] (
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_a] char(10) NULL,
-    [code_p] nvarchar(20) NULL,
-    [name_p] nvarchar(250) NULL,
-    [family_p] nvarchar(50) NULL,
-    [code_mali] nvarchar(50) NULL,
-    [code_keshvar] nvarchar(50) NULL,
-    [sh_shanasname] nvarchar(50) NULL,
-    [name_padar] nvarchar(200) NULL,
-    [g_fal] int NULL,
-    [code_keshvar_sodor] nvarchar(50) NULL,
-    [code_ostan_sodor] nvarchar(50) NULL,
-    [code_shahr_sodor] nvarchar(50) NULL,
-    [name_shahr_sodor] nvarchar(200) NULL,
-    [code_keshvar_tavalod] nvarchar(50) NULL,
-    [code_ostan_tavalod] nvarchar(50) NULL,
-    [code_shahr_tavalod] nvarchar(50) NULL,
-    [name_shahr_tavalod] nvarchar(200) NULL,
-    [jansiat] nvarchar(50) NULL,
-    [sh_seryal_a] nvarchar(50) NULL,
-    [sh_seryal_b] nvarchar(50) NULL,
-    [tarikh_tavalod] nvarchar(10) NULL,
-    [tarikh_sodor] nvarchar(10) NULL,
-    [bakhsh_sodor] nvarchar(50) NULL,
-    [tahol] nvarchar(50) NULL,
-    [pic] image NULL
 )
 GO
 
@@ -3768,52 +2746,6 @@ CREATE TABLE [dbo].[p_Ev_Ahkam_Sayer] (
     [code_dy] nvarchar(50) NULL,
     [Pasandaz] int NULL,
     [code_kargah] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_Ev_Ahkam_Sayer_show] (
-    [shomare_parvande] nvarchar(50) NULL,
-    [shomare_shobe_daraye] nvarchar(50) NULL,
-    [name_shobe_daraye] nvarchar(200) NULL,
-    [code_gorohe_maliati] nvarchar(50) NULL,
-    [name_gorohe_maliati] nvarchar(200) NULL,
-    [code_kargah] nvarchar(50) NULL,
-    [shomare_shobe_taminajtamai] nvarchar(50) NULL,
-    [name_shobe_taminajtamai] nvarchar(200) NULL,
-    [shomare_bimetaminejtemai] nvarchar(50) NULL,
-    [code_bimedarmani] nvarchar(50) NULL,
-    [code_shobe_bimedarmani] nvarchar(50) NULL,
-    [name_shobe_bimedarmani] nvarchar(200) NULL,
-    [shomare_bimedarmani] nvarchar(50) NULL,
-    [code_bimebazneshastagi] nvarchar(50) NULL,
-    [shomare_shobe_bimebazneshastagi] nvarchar(50) NULL,
-    [name_shobe_bimebazneshastagi] nvarchar(200) NULL,
-    [shomare_bimebazneshastagi] nvarchar(50) NULL,
-    [code_bimedana] nvarchar(50) NULL,
-    [shomare_shobe_bimedana] nvarchar(50) NULL,
-    [name_shobe_bimedana] nvarchar(200) NULL,
-    [shomare_bimedana] nvarchar(50) NULL,
-    [code_bimealborz] nvarchar(50) NULL,
-    [shomare_shobe_bimealborz] nvarchar(50) NULL,
-    [name_shobe_bimealborz] nvarchar(200) NULL,
-    [shomare_bimealborz] nvarchar(50) NULL,
-    [Sabt] bit NULL,
-    [flag] bit NULL,
-    [chek_taminejtemai] nvarchar(50) NULL,
-    [chek_bimedarmani] nvarchar(50) NULL,
-    [chek_bimebazneshastagi] nvarchar(50) NULL,
-    [chek_darayi] nvarchar(50) NULL,
-    [chek_takmili] nvarchar(50) NULL,
-    [chek_omr] nvarchar(50) NULL,
-    [mafiattakmili] nvarchar(50) NULL,
-    [mafiatomr] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [sh_hokm] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -3997,43 +2929,6 @@ CREATE TABLE [dbo].[p_jadvale_maliati] (
 )
 GO
 
-CREATE TABLE [dbo].[p_jadvale_maliati_show] (
-    [tarikh_ejra] nvarchar(10) NULL,
-    [name_jadval] nvarchar(200) NULL,
-    [name_gorohe_maliati] nvarchar(200) NULL,
-    [code_makhfi] nvarchar(50) NULL,
-    [tarikh_sodor] nvarchar(10) NULL,
-    [code_a] char(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_jadvale_peyvast] (
-    [code_p] nvarchar(20) NULL,
-    [code_makhfi] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_jadvale_peyvast_show] (
-    [mablag_ta] numeric(18, 0) NULL,
-    [code_makhfi] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_peyvast] int NULL,
-    [mablag_az] numeric(18, 0) NULL,
-    [nerkh] int NULL,
-    [mablag_mashmul] nvarchar(50) NULL,
-    [maliat_joz] numeric(18, 0) NULL
-)
-GO
-
 CREATE TABLE [dbo].[P_Ka_GorohShogli] (
     [id] int NULL,
     [Goroh] nvarchar(50) NULL,
@@ -4086,48 +2981,6 @@ CREATE TABLE [dbo].[p_kargah] (
 )
 GO
 
-CREATE TABLE [dbo].[p_kargah_show] (
-    [code_kargah] nvarchar(50) NULL,
-    [shomare_kargah] nvarchar(50) NULL,
-    [name_kargah] nvarchar(200) NULL,
-    [geyre_faal] bit NULL,
-    [radif_peyman] nvarchar(50) NULL,
-    [name_karfarma] nvarchar(200) NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [Address] nvarchar(500) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [nerkhe_hage_bime] nvarchar(50) NULL,
-    [code_sazeman] nvarchar(50) NULL,
-    [shomare_shobe] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
-    [name_amalkar] nvarchar(200) NULL,
-    [noe] smallint NULL,
-    [code_estakhdam] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [code_p] nvarchar(20) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
-    [code_estekhdam] nvarchar(50) NULL,
-    [noe_estekhdam] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_keshvar] (
     [code_keshvar] nvarchar(50) NULL,
     [name_keshvar] nvarchar(200) NULL,
@@ -4173,18 +3026,6 @@ CREATE TABLE [dbo].[p_khadamat_darmani] (
 )
 GO
 
-CREATE TABLE [dbo].[p_khadamat_darmani_show] (
-    [tarikh_ejra] nvarchar(10) NULL,
-    [code_shenasai] nvarchar(50) NULL,
-    [noe_edare] nvarchar(50) NULL,
-    [a1] nvarchar(50) NULL,
-    [a2] nvarchar(50) NULL,
-    [b1] nvarchar(50) NULL,
-    [b2] nvarchar(50) NULL,
-    [code_makhfi] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_kosorat_estekhdam_hesab] (
     [name_kosorat] nvarchar(200) NULL,
     [code_estekhdam] int NULL,
@@ -4203,15 +3044,6 @@ CREATE TABLE [dbo].[p_kosorat_estekhdam_hesab] (
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_kosorat_estekhdam_show] (
-    [name_kosorat] nvarchar(200) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
 )
 GO
 
@@ -4235,32 +3067,6 @@ CREATE TABLE [dbo].[p_M_Mamoriyat] (
     [sal_jari] int NULL DEFAULT ((0)),
     [mah_jari] int NULL DEFAULT ((0)),
     [SalmaliM] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_M_MamoriyatSandHogog] (
-    [MabBad] numeric(18, 0) NULL,
-    [MabBas] numeric(18, 0) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [code_hv] nvarchar(50) NULL,
-    [name_hv] nvarchar(200) NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [DateB] nvarchar(10) NULL
 )
 GO
 
@@ -4402,24 +3208,6 @@ CREATE TABLE [dbo].[p_M_Mohasebe_Moavage] (
 )
 GO
 
-CREATE TABLE [dbo].[p_M_Mohasebe_Moavage_sanad_hoGOg] (
-    [code_estakhdam] nvarchar(50) NULL,
-    [sal_moaser] int NULL,
-    [mah_moaser] int NULL,
-    [code_p] nvarchar(20) NULL,
-    [name_amalkar] nvarchar(200) NULL,
-    [magdar] numeric(18, 0) NULL,
-    [noe_amalkar] nvarchar(50) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_madrak] (
     [code_madrak] nvarchar(50) NULL,
     [name_madrak] nvarchar(200) NULL,
@@ -4459,55 +3247,6 @@ CREATE TABLE [dbo].[P_Mashmol] (
 )
 GO
 
-CREATE TABLE [dbo].[p_max_sal_soderEydi] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Eydi] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_sal_sodermazaya] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_mazaya] nvarchar(150) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_sal_sodersanavat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Sanavat] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_salsodore_karkard] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_salsodore_kosorat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_kosorat] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_salsodore_taahodat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_taahodat] nvarchar(150) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_max_salsodore_vam] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_vam] nvarchar(150) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_mazaya_estekhdam_hesab] (
     [name_mazaya] nvarchar(150) NULL,
     [code_estekhdam] int NULL,
@@ -4526,75 +3265,6 @@ CREATE TABLE [dbo].[p_mazaya_estekhdam_hesab] (
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_mazaya_estekhdam_show] (
-    [name_mazaya] nvarchar(150) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_morakhasi_khososiat_show] (
-    [sale_ejra] nvarchar(50) NULL,
-    [mahe_ejra] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [moaser_bazkharid] nvarchar(50) NULL,
-    [estegrar] nvarchar(50) NULL,
-    [geyre_faal] bit NULL,
-    [adame_sodore_mojavez] nvarchar(50) NULL,
-    [ejaze_pish_estefade] nvarchar(50) NULL,
-    [morakhasi_bedune_hogug] nvarchar(50) NULL,
-    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [zakhire] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [mande_sabet] int NULL,
-    [mande_rooz] int NULL,
-    [mande_saat] int NULL,
-    [mande_dagige] int NULL,
-    [entegale_kol] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_morakhasi_mojavez_show] (
-    [shomare] int NULL,
-    [Tarikh] nvarchar(10) NULL,
-    [code_p] nvarchar(20) NULL,
-    [name_p] nvarchar(250) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [start_date] nvarchar(10) NULL,
-    [end_date] nvarchar(10) NULL,
-    [sub_hh] nvarchar(50) NULL,
-    [sub_mm] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [jam_rooz] numeric(18, 0) NULL,
-    [in_date] nvarchar(10) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL,
-    [start_hh] nvarchar(50) NULL,
-    [start_mm] nvarchar(50) NULL,
-    [end_hh] nvarchar(50) NULL,
-    [end_mm] nvarchar(50) NULL,
-    [sh_hokm] nvarchar(50) NULL,
-    [mabna] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [code_estakhdam] nvarchar(50) NULL
 )
 GO
 
@@ -4641,19 +3311,6 @@ CREATE TABLE [dbo].[p_poste_sazemani] (
 )
 GO
 
-CREATE TABLE [dbo].[p_poste_sazemani_datagrid_show] (
-    [id] int NULL,
-    [code_post] nvarchar(50) NULL,
-    [name_post] nvarchar(200) NULL,
-    [vahed_sazemani] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_raste] (
     [code_raste] nvarchar(50) NULL,
     [name_raste] nvarchar(200) NULL,
@@ -4688,21 +3345,6 @@ CREATE TABLE [dbo].[p_sal_mali] (
     [code_sale_gabl] nvarchar(50) NULL,
     [Sabt] bit NULL,
     [flag] bit NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_sale_mali_show] (
-    [name] nvarchar(200) NULL,
-    [shoro] nvarchar(10) NULL,
-    [payan] nvarchar(10) NULL,
-    [code_sale_gabl] nvarchar(50) NULL,
-    [name_sale_gabl] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -4790,30 +3432,6 @@ CREATE TABLE [dbo].[p_sazeman] (
 )
 GO
 
-CREATE TABLE [dbo].[p_sazeman_show] (
-    [name_sazeman] nvarchar(200) NULL,
-    [noe] smallint NULL,
-    [geyre_faal] bit NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
-    [code_sazeman] nvarchar(50) NULL,
-    [Shomarehesab] nvarchar(50) NULL,
-    [code_shobe] nvarchar(50) NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [shomare_shobe] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_setSabt] (
     [code_estekhdam] nvarchar(50) NULL,
     [Sabt] bit NULL,
@@ -4860,18 +3478,6 @@ CREATE TABLE [dbo].[p_shahr] (
 )
 GO
 
-CREATE TABLE [dbo].[p_shahr_show] (
-    [name_shahr] nvarchar(200) NULL,
-    [code_keshvar] nvarchar(50) NULL,
-    [code_ostan] nvarchar(50) NULL,
-    [code_shahr] nvarchar(50) NULL,
-    [name_ostan] nvarchar(200) NULL,
-    [name_keshvar] nvarchar(200) NULL,
-    [pish_shomare_shahr] nvarchar(50) NULL,
-    [Masafat] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_shobe] (
     [code_shobe] nvarchar(50) NULL,
     [name_shobe] nvarchar(200) NULL,
@@ -4896,32 +3502,6 @@ CREATE TABLE [dbo].[p_shobe] (
     [code_v2] nvarchar(50) NULL,
     [CodeMarhale] nvarchar(50) NULL,
     [code_t2hp] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_shobe_show] (
-    [code_h] char(20) NULL,
-    [name_shobe] nvarchar(200) NULL,
-    [code_egtesadi] nvarchar(50) NULL,
-    [shomare_sabt] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL,
-    [shomare_shobe] nvarchar(50) NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [name_h] nvarchar(200) NULL,
-    [code_t2] int NULL,
-    [CodeSazman] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
-    [code_shobe] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL
 )
 GO
 
@@ -4956,15 +3536,6 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_hesab] (
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
-    [name_taahodat] nvarchar(150) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
 )
 GO
 
@@ -5111,58 +3682,6 @@ CREATE TABLE [dbo].[pardakht1] (
 )
 GO
 
-CREATE TABLE [dbo].[pardakht1_show] (
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sanad] nchar(10) NULL,
-    [falag] char(1) NULL,
-    [nagde] nvarchar(50) NULL,
-    [code_g_daryaftkonande] nvarchar(50) NULL,
-    [code_k_daryaftkonande] nvarchar(50) NULL,
-    [code_m_daryaftkonande] nvarchar(50) NULL,
-    [code_t_daryaftkonande] nvarchar(50) NULL,
-    [code_t2_daryaftkonande] nvarchar(50) NULL,
-    [code_gv_daryaftkonande] nvarchar(50) NULL,
-    [code_zv_daryaftkonande] nvarchar(50) NULL,
-    [code_h_daryaftkonande] nvarchar(50) NULL,
-    [name_daryaftkonande] nvarchar(200) NULL,
-    [code_h_zv_daryaftkonande] nvarchar(50) NULL,
-    [name_zv_daryaftkonande] nvarchar(200) NULL,
-    [code_g_daramad] nvarchar(50) NULL,
-    [code_k_daramad] nvarchar(50) NULL,
-    [code_m_daramad] nvarchar(50) NULL,
-    [code_t_daramad] nvarchar(50) NULL,
-    [code_t2_daramad] nvarchar(50) NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [code_h_daramad] nvarchar(50) NULL,
-    [name_daramad] nvarchar(200) NULL,
-    [code_h_zv_daramad] nvarchar(50) NULL,
-    [name_zv_daramad] nvarchar(200) NULL,
-    [mablag_nagd] nvarchar(50) NULL,
-    [sh_phish] nvarchar(50) NULL,
-    [shomare_parvand1] nvarchar(50) NULL,
-    [shomarePlak] nvarchar(50) NULL,
-    [date_fish] nvarchar(10) NULL,
-    [kolbadahi] nvarchar(50) NULL,
-    [tasgit] nvarchar(50) NULL,
-    [sh_phish1] nvarchar(50) NULL,
-    [date_fish1] nvarchar(10) NULL,
-    [sh_phish2] nvarchar(50) NULL,
-    [date_fish2] nvarchar(10) NULL,
-    [sh_phish3] nvarchar(50) NULL,
-    [date_fish3] nvarchar(10) NULL,
-    [babat] nvarchar(50) NULL,
-    [code_d] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[pardakht2] (
     [salmali] int NULL,
     [code_d] int NULL DEFAULT ((0)),
@@ -5303,53 +3822,6 @@ CREATE TABLE [dbo].[pardakht_daramad] (
 )
 GO
 
-CREATE TABLE [dbo].[pardakht_daramad_max] (
-    [code_g_daramad] nvarchar(50) NULL,
-    [code_k_daramad] nvarchar(50) NULL,
-    [code_m_daramad] nvarchar(50) NULL,
-    [code_t_daramad] nvarchar(50) NULL,
-    [code_t2_daramad] nvarchar(50) NULL,
-    [code_gv_daramad] int NULL,
-    [code_zv_daramad] int NULL,
-    [code_m1_daramad] nvarchar(50) NULL,
-    [code_m2_daramad] nvarchar(50) NULL,
-    [code_m3_daramad] nvarchar(50) NULL,
-    [code_h_daramd] nvarchar(50) NULL,
-    [name_h_daramad] nvarchar(200) NULL,
-    [CodeVabaste] nvarchar(50) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[pardakht_show] (
-    [code_g_h_a] int NULL,
-    [code_k_h_a] nvarchar(50) NULL,
-    [code_m_h_a] nvarchar(50) NULL,
-    [code_t_h_a] nvarchar(50) NULL,
-    [code_t2_h_a] nvarchar(50) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_d] int NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_g_daramad_r] int NULL,
-    [code_g_t_a] int NULL,
-    [noe_chek] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[PardakhtAmaliyat1] (
     [salmali] int NULL,
     [code] numeric(18, 0) NULL,
@@ -5380,19 +3852,6 @@ CREATE TABLE [dbo].[PardakhtAmaliyat2] (
     [entakhab] nvarchar(50) NULL,
     [vaziatgabli] nvarchar(50) NULL,
     [vaziatgabliF] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[PardakhtAmaliyat_show] (
-    [mablag_chek] numeric(15, 0) NULL,
-    [code] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL
 )
 GO
 
@@ -5677,7 +4136,6 @@ CREATE TABLE [dbo].[Sanad2Del] (
     [code_m3] int NULL DEFAULT ((0)),
     [noe_atf] nvarchar(50) NULL,
     [name_h_m] char(100) NULL,
-    [shomare_hesab] nvarchar(50) NULL,
     [chek] bit NULL DEFAULT ((0)),
     [dae_ch] char(10) NULL,
     [vagh] nvarchar(50) NULL,
@@ -5723,37 +4181,6 @@ CREATE TABLE [dbo].[sanad2markazhazine] (
 )
 GO
 
-CREATE TABLE [dbo].[sanad2show] (
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_goroh] int NULL,
-    [code_zirgoroh] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_h] char(20) NULL,
-    [r] int NULL,
-    [sharh_articl] nvarchar(500) NULL,
-    [mab_bad] numeric(15, 2) NULL,
-    [mab_bas] numeric(18, 0) NULL,
-    [chek] bit NULL,
-    [shomare] int NULL,
-    [sh_fish] nvarchar(50) NULL,
-    [code_s] int NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [code_mh] int NULL,
-    [noe_atf] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[sanadmadarekpayvast] (
     [salmali] int NULL,
     [code_s] int NULL,
@@ -5764,97 +4191,6 @@ CREATE TABLE [dbo].[sanadmadarekpayvast] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [name_t2] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h] nvarchar(50) NULL,
-    [name_h] nvarchar(200) NULL,
-    [Sabt] bit NULL,
-    [name_g] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
-    [salmali] int NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_t2] int NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab_vabaste] (
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_zirgroh] int NULL,
-    [code_groh] int NULL,
-    [code_t2] int NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [code_a] char(10) NULL,
-    [salmali] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hv] nvarchar(50) NULL,
-    [name_hv] nvarchar(200) NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [name_zirgroh] nvarchar(200) NULL,
-    [code_h] char(20) NULL
-)
-GO
-
-CREATE TABLE [dbo].[shahr_maliat] (
-    [name_ostan] nvarchar(200) NULL,
-    [name_shahr] nvarchar(200) NULL
 )
 GO
 
@@ -5910,20 +4246,6 @@ CREATE TABLE [dbo].[shobe] (
     [En] int NULL,
     [code_sh] char(10) NULL,
     [code] numeric(18, 0) NULL
-)
-GO
-
-CREATE TABLE [dbo].[shobe_show] (
-    [code] numeric(18, 0) NULL,
-    [code_b] char(10) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_a] char(10) NULL,
-    [code_sha] nvarchar(50) NULL,
-    [code_ba] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [name_b] nvarchar(200) NULL,
-    [name] nvarchar(200) NULL
 )
 GO
 
@@ -6500,11 +4822,6 @@ CREATE TABLE [dbo].[Table_P_zamayem] (
 )
 GO
 
-CREATE TABLE [dbo].[Table_TanZimat_deh] (
-    [ShowExcel] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[tafsili_hasab] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -6527,9 +4844,6 @@ CREATE TABLE [dbo].[tafsili_hasab] (
     [DateSabt] nvarchar(10) NULL,
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL,
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0))
 )
 GO
@@ -6557,30 +4871,7 @@ CREATE TABLE [dbo].[tafsili_hasab2] (
     [DateSabt] nvarchar(10) NULL,
     [NoeEtebar] nvarchar(50) NULL,
     [NoeMasraf] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
     [Sagf] int NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[test_moror_dastachek] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [code_dasta] nvarchar(50) NULL,
-    [name_dasta] nvarchar(200) NULL,
-    [sh_sh] nvarchar(50) NULL,
-    [sh_pa] nvarchar(50) NULL,
-    [tadad] float NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -6588,106 +4879,6 @@ CREATE TABLE [dbo].[transmission] (
     [Date] varbinary(max) NULL,
     [code_dy] nvarchar(50) NULL,
     [SalErsal] varbinary(max) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_AR_Blok_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [NameBoluk] nvarchar(200) NULL,
-    [Gheyrefaal] int NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevae_Adavat] (
-    [IdAavat] int NULL,
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar] (
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sarparast] int NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar_AvalDore] (
-    [name] nvarchar(200) NULL,
-    [LastName] nvarchar(200) NULL,
-    [Talab] nvarchar(50) NULL,
-    [id] int NULL,
-    [CodeKhanevar] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Avarez] smallint NULL,
-    [DateDaryaft] nvarchar(10) NULL,
-    [Bedehi] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar_Parvane] (
-    [IdParvane] int NULL,
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar_RizMohasebat] (
-    [name] nvarchar(200) NULL,
-    [LastName] nvarchar(200) NULL,
-    [MablaghAvarez] nvarchar(50) NULL,
-    [Moavaghe] nvarchar(50) NULL,
-    [Takhfif] numeric(15, 2) NULL,
-    [BedehiGabli] numeric(18, 0) NULL,
-    [TalabGabli] numeric(18, 0) NULL,
-    [id] int NULL,
-    [CodeKhanevar] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [DateDaryaft] nvarchar(10) NULL,
-    [IdAvarez] numeric(18, 0) NULL,
-    [IdMohasebe] int NULL,
-    [IdRiz] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL,
-    [DateMohasebe] nvarchar(10) NULL,
-    [IdGabz] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar_Zamin_AmKh_AmOm] (
-    [CodeKhanevar] int NULL,
-    [IdFard] int NULL,
-    [CodeAmKh] nvarchar(50) NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [AddressZamin] nvarchar(500) NULL,
-    [MasahatArseZ] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [MasahatAyanZ] nvarchar(50) NULL,
-    [parvaneDarad] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar_Zamin_AmOm] (
-    [IdAm] int NULL,
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -6782,18 +4973,6 @@ CREATE TABLE [dbo].[vosol_bargashti2] (
 )
 GO
 
-CREATE TABLE [dbo].[vosol_bargashti_show] (
-    [mablag_chek] numeric(15, 0) NULL,
-    [code] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[zamayem] (
     [IdKarbar] int NULL DEFAULT ((0)),
     [salmali] int NULL,
@@ -6837,9 +5016,7 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [Sath] nvarchar(50) NULL,
     [adamchapgovahi] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
-    [Darsadkhak] nvarchar(50) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL
+    [Darsadkhak] nvarchar(50) NULL
 )
 GO
 
@@ -6876,6 +5053,606 @@ CREATE TABLE [dbo].[zirgroh_vabasteashgas] (
     [r] int NULL,
     [code_m] int NULL,
     [code_groh] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[arzesh_seting] (
+    [malyat] nvarchar(50) NULL,
+    [Avarez] smallint NULL,
+    [date_as] nvarchar(10) NULL,
+    [date_ta] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code] numeric(18, 0) NULL,
+    [Arzesh] bit NULL,
+    [Takhfif] numeric(15, 2) NULL
+)
+GO
+
+CREATE TABLE [dbo].[boje_jam] (
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL,
+    [mab_boje_p] numeric(18, 0) NULL,
+    [mab_boje_m] numeric(18, 0) NULL,
+    [mab_boje_motamem_p] numeric(18, 0) NULL,
+    [mab_boje_motamem] numeric(18, 0) NULL,
+    [SabtOs] nvarchar(50) NULL,
+    [SabtSh] int NULL,
+    [SabtBa] nvarchar(50) NULL,
+    [SabtDa] nvarchar(50) NULL,
+    [SabtDy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [id] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [mab_pishnadi_e] numeric(18, 0) NULL,
+    [mab_mosavab_e] numeric(18, 0) NULL,
+    [mab_motamem_p_e] numeric(18, 0) NULL,
+    [mab_motamem_e] numeric(18, 0) NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_rostaye] (
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [mab_pishnadi_r] numeric(18, 0) NULL,
+    [mab_mosavab_r] numeric(18, 0) NULL,
+    [mab_motamem_p_r] numeric(18, 0) NULL,
+    [mab_motamem_r] numeric(18, 0) NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[chap_sanad] (
+    [code_s] int NULL,
+    [salmali] int NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_avaldore_show] (
+    [code_g_daramad_r] nvarchar(50) NULL,
+    [code_k_daramad_r] nvarchar(50) NULL,
+    [code_m_daramad_r] nvarchar(50) NULL,
+    [code_t_daramad_r] nvarchar(50) NULL,
+    [code_t2_daramad_r] nvarchar(50) NULL,
+    [code_h_daramad_r] nvarchar(50) NULL,
+    [name_h_daramad_r] nvarchar(200) NULL,
+    [id] int NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[code_hasabvabaste] (
+    [code_groh] int NULL,
+    [code_m] int NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [name_h] nvarchar(200) NULL,
+    [name_groh] nvarchar(200) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [gofl] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_erja_name] (
+    [code_erja] nvarchar(50) NULL,
+    [mohlat_agdam] nvarchar(50) NULL,
+    [sharh_arja] nvarchar(500) NULL,
+    [date_erja] nvarchar(10) NULL,
+    [time_erja] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [code_karbar] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_girandagan_namevarde] (
+    [code_girande] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_kartable_namevarde] (
+    [code_erjakonande] nvarchar(50) NULL,
+    [code_dayaftkonande] nvarchar(50) NULL,
+    [sh_sabt] int NULL,
+    [code] numeric(18, 0) NULL,
+    [id] int NULL,
+    [noe] smallint NULL,
+    [tayid] nvarchar(50) NULL,
+    [moshahede] nvarchar(50) NULL,
+    [code_dabirkhane] nvarchar(50) NULL,
+    [code_dore] nvarchar(50) NULL,
+    [noe_erja] nvarchar(50) NULL,
+    [date_agdam] nvarchar(10) NULL,
+    [zaman_agdam] nvarchar(50) NULL,
+    [sharh_agdam] nvarchar(500) NULL,
+    [shomare_pasokh] nvarchar(50) NULL,
+    [Emza] int NULL,
+    [code_erja] nvarchar(50) NULL,
+    [NoeName] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_shakhs_daronsazmani_show] (
+    [name_k] nvarchar(100) NULL,
+    [onvan] nvarchar(50) NULL,
+    [code_sh] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_shakhse_daron_boron_sazmani] (
+    [name_k] nvarchar(100) NULL,
+    [noe_indax] nvarchar(50) NULL,
+    [code_sh] char(10) NULL,
+    [noe] smallint NULL
+)
+GO
+
+CREATE TABLE [dbo].[d_vorod_show] (
+    [code_p] nvarchar(20) NULL,
+    [name_p] nvarchar(250) NULL,
+    [name] nvarchar(200) NULL,
+    [code] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftar_asnad_daryaftani_show_max_bank] (
+    [sh_chek] nvarchar(50) NULL,
+    [sh_jari] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [vaziat] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [r] int NULL,
+    [name_h_bank] nvarchar(200) NULL,
+    [name_vabste_hesabentazami] nvarchar(200) NULL,
+    [date_daryaft] nvarchar(10) NULL,
+    [name_bank_shobe] nvarchar(200) NULL,
+    [date_chek_asli] nvarchar(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftar_atabarat] (
+    [code_s] smallint NULL,
+    [r] smallint NULL,
+    [sabt_m] bit NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daryaftmaliprint] (
+    [noe] smallint NULL,
+    [code_d] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [code_gv_daramad] int NULL,
+    [code_zv_daramad] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[DatstrasiHesab] (
+    [code_k] int NULL,
+    [IdKarbar] int NULL,
+    [code_g] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[dg_nagde_vagozari_daryafty_bank_show] (
+    [code_d] int NULL,
+    [r_d] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[dg_vosol_bargashti_show] (
+    [id] int NULL,
+    [date_chek] nvarchar(10) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[GimatGathe] (
+    [IdGa] int NULL,
+    [GimatGA] nvarchar(50) NULL,
+    [IdGo] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_jadvale_peyvast] (
+    [code_p] nvarchar(20) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
+    [name_amalkar] nvarchar(200) NULL,
+    [noe] smallint NULL,
+    [code_estakhdam] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
+    [code_estekhdam] nvarchar(50) NULL,
+    [noe_estekhdam] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_kosorat_estekhdam_show] (
+    [name_kosorat] nvarchar(200) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_soderEydi] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_Eydi] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_sodermazaya] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_mazaya] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_sal_sodersanavat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_Sanavat] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_karkard] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_kosorat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_kosorat] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_taahodat] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_taahodat] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_max_salsodore_vam] (
+    [sale_sodor] nvarchar(50) NULL,
+    [mahe_sodor] nvarchar(50) NULL,
+    [name_vam] nvarchar(150) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_mazaya_estekhdam_show] (
+    [name_mazaya] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_morakhasi_khososiat_show] (
+    [sale_ejra] nvarchar(50) NULL,
+    [mahe_ejra] nvarchar(50) NULL,
+    [sagfe_m_rooz] nvarchar(50) NULL,
+    [sagfe_m_saat] nvarchar(50) NULL,
+    [sagfe_m_dagige] nvarchar(50) NULL,
+    [moaser_bazkharid] nvarchar(50) NULL,
+    [estegrar] nvarchar(50) NULL,
+    [geyre_faal] bit NULL,
+    [adame_sodore_mojavez] nvarchar(50) NULL,
+    [ejaze_pish_estefade] nvarchar(50) NULL,
+    [morakhasi_bedune_hogug] nvarchar(50) NULL,
+    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [zakhire] nvarchar(50) NULL,
+    [zakhire_m_rooz] nvarchar(50) NULL,
+    [zakhire_m_saat] nvarchar(50) NULL,
+    [zakhire_m_dagige] nvarchar(50) NULL,
+    [mande_sabet] int NULL,
+    [mande_rooz] int NULL,
+    [mande_saat] int NULL,
+    [mande_dagige] int NULL,
+    [entegale_kol] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_morakhasi_mojavez_show] (
+    [shomare] int NULL,
+    [Tarikh] nvarchar(10) NULL,
+    [code_p] nvarchar(20) NULL,
+    [name_p] nvarchar(250) NULL,
+    [name_karkard] nvarchar(200) NULL,
+    [start_date] nvarchar(10) NULL,
+    [end_date] nvarchar(10) NULL,
+    [sub_hh] nvarchar(50) NULL,
+    [sub_mm] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [jam_rooz] numeric(18, 0) NULL,
+    [in_date] nvarchar(10) NULL,
+    [code_morakhasi] nvarchar(50) NULL,
+    [code_khososiat] nvarchar(50) NULL,
+    [start_hh] nvarchar(50) NULL,
+    [start_mm] nvarchar(50) NULL,
+    [end_hh] nvarchar(50) NULL,
+    [end_mm] nvarchar(50) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [mabna] nvarchar(50) NULL,
+    [sagfe_m_rooz] nvarchar(50) NULL,
+    [sagfe_m_saat] nvarchar(50) NULL,
+    [sagfe_m_dagige] nvarchar(50) NULL,
+    [zakhire_m_rooz] nvarchar(50) NULL,
+    [zakhire_m_saat] nvarchar(50) NULL,
+    [zakhire_m_dagige] nvarchar(50) NULL,
+    [code_estakhdam] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_sale_mali_show] (
+    [name] nvarchar(200) NULL,
+    [shoro] nvarchar(10) NULL,
+    [payan] nvarchar(10) NULL,
+    [code_sale_gabl] nvarchar(50) NULL,
+    [name_sale_gabl] nvarchar(200) NULL,
+    [code] numeric(18, 0) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
+    [name_taahodat] nvarchar(150) NULL,
+    [code_estekhdam] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_da] char(10) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
+    [salmali] int NULL,
+    [name_g] nvarchar(200) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_m] nvarchar(200) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[serch_hasab_vabaste] (
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL,
+    [code_zirgroh] int NULL,
+    [code_groh] int NULL,
+    [code_t2] int NULL,
+    [code_t] int NULL,
+    [code_m] int NULL,
+    [code_k] int NULL,
+    [code_g] int NULL,
+    [code_a] char(10) NULL,
+    [salmali] int NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_hv] nvarchar(50) NULL,
+    [name_hv] nvarchar(200) NULL,
+    [name_g] nvarchar(200) NULL,
+    [code_hk] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_hm] nvarchar(50) NULL,
+    [name_m] nvarchar(50) NULL,
+    [code_ht] nvarchar(50) NULL,
+    [name_t] nvarchar(200) NULL,
+    [code_h_t2] nvarchar(50) NULL,
+    [name_t2] nvarchar(200) NULL,
+    [name_groh] nvarchar(200) NULL,
+    [name_zirgroh] nvarchar(200) NULL,
+    [code_h] char(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[shahr_maliat] (
+    [name_ostan] nvarchar(200) NULL,
+    [name_shahr] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_TanZimat_deh] (
+    [ShowExcel] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[test_moror_dastachek] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_h] char(20) NULL,
+    [name_h] nvarchar(200) NULL,
+    [code_dasta] nvarchar(50) NULL,
+    [name_dasta] nvarchar(200) NULL,
+    [sh_sh] nvarchar(50) NULL,
+    [sh_pa] nvarchar(50) NULL,
+    [tadad] float NULL,
+    [code_t2] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_AR_Blok_ZirBlok] (
+    [name] nvarchar(200) NULL,
+    [id] int NULL,
+    [CodeBoluk] nvarchar(50) NULL,
+    [NameBoluk] nvarchar(200) NULL,
+    [Gheyrefaal] int NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevae_Adavat] (
+    [IdAavat] int NULL,
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [Sarparast] nvarchar(50) NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
+)
+GO
+
+CREATE TABLE [dbo].[View_Khanevar] (
+    [CodeKhanevar] int NULL,
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Sarparast] int NULL,
+    [CodeMelli] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -7232,5 +6009,630 @@ FROM dbo.code_hasab AS c
      INNER JOIN dbo.zirgroh_vabaste AS z ON z.salmali = e.salmali AND z.code_groh = e.code_groh AND z.code_m = e.code_zirgroh
         AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy
 WHERE c.salmali = @salmali)
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Views of the chart of accounts that the code reads but never creates.
+-- ---------------------------------------------------------------------------------------------
+
+-- Every account of the four-level chart (group code_g / kol code_k / moein code_m / tafsili code_t /
+-- tafsili2 code_t2) with its code (code_h) and name (name_m); the lower levels are 0 on the upper
+-- rows. Read by account pickers and code/name look-ups across calriro, Miritor and mivirel.
+CREATE VIEW [dbo].[code_hasab] AS
+SELECT k.code_h, k.code_g, k.salmali, k.code_k, 0 AS code_m, 0 AS code_t, 0 AS code_t2, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy,
+       k.name_k AS name_m, N'' AS Bank_name, 1 AS RCode, 0 AS noe_vabaste
+FROM dbo.kol_hasab AS k
+UNION ALL
+SELECT m.code_h, m.code_g, m.salmali, m.code_k, m.code_m, 0, 0, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy, m.name_m, N'', 2, m.noe_vabaste
+FROM dbo.moein_hasab AS m
+UNION ALL
+SELECT t.code_h, t.code_g, t.salmali, t.code_k, t.code_m, t.code_t, 0, t.code_a, t.code_sh, t.code_b, t.code_da, t.code_dy, t.name_t, N'', 3, t.noe_vabaste
+FROM dbo.tafsili_hasab AS t
+UNION ALL
+SELECT t2.code_h, t2.code_g, t2.salmali, t2.code_k, t2.code_m, t2.code_t, t2.code_t2, t2.code_a, t2.code_sh, t2.code_b, t2.code_da, t2.code_dy, t2.name_t2, N'', 4, t2.noe_vabaste
+FROM dbo.tafsili_hasab2 AS t2
+GO
+
+-- The same accounts with the codes and names of every level above them (code_hk/name_k,
+-- code_hm/name_m, code_ht/name_t, code_h_t2/name_t2, name_g): budget views, budget and voucher
+-- reports, SelbeTo's account picker (Sabt = 0, the upper rows have 0 in the lower codes).
+CREATE VIEW [dbo].[serch_hasab] AS
+SELECT k.salmali, k.code_g, k.code_k, 0 AS code_m, 0 AS code_t, 0 AS code_t2, N'' AS name_t2, '' AS code_h_t2, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy,
+       k.code_h AS code_hk, k.name_k, '' AS code_hm, N'' AS name_m, '' AS code_ht, N'' AS name_t,
+       k.code_h, k.name_k AS name_h, 0 AS sabt,
+       (SELECT TOP (1) g.name_g FROM dbo.goroh_hasab AS g WHERE g.salmali = k.salmali AND g.code_g = k.code_g AND g.code_a = k.code_a AND g.code_sh = k.code_sh AND g.code_b = k.code_b AND g.code_da = k.code_da AND g.code_dy = k.code_dy) AS name_g
+FROM dbo.kol_hasab AS k
+UNION ALL
+SELECT m.salmali, m.code_g, m.code_k, m.code_m, 0, 0, N'', '', m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy, k.code_h, k.name_k, m.code_h, m.name_m, '', N'',
+       m.code_h, m.name_m, 0,
+       (SELECT TOP (1) g.name_g FROM dbo.goroh_hasab AS g WHERE g.salmali = m.salmali AND g.code_g = m.code_g AND g.code_a = m.code_a AND g.code_sh = m.code_sh AND g.code_b = m.code_b AND g.code_da = m.code_da AND g.code_dy = m.code_dy)
+FROM dbo.moein_hasab AS m
+     LEFT OUTER JOIN dbo.kol_hasab AS k ON k.salmali = m.salmali AND k.code_g = m.code_g AND k.code_k = m.code_k AND k.code_a = m.code_a AND k.code_sh = m.code_sh AND k.code_b = m.code_b AND k.code_da = m.code_da AND k.code_dy = m.code_dy
+UNION ALL
+SELECT t.salmali, t.code_g, t.code_k, t.code_m, t.code_t, 0, N'', '', t.code_a, t.code_sh, t.code_b, t.code_da, t.code_dy, k.code_h, k.name_k, m.code_h, m.name_m,
+       t.code_h, t.name_t, t.code_h, t.name_t, 0,
+       (SELECT TOP (1) g.name_g FROM dbo.goroh_hasab AS g WHERE g.salmali = t.salmali AND g.code_g = t.code_g AND g.code_a = t.code_a AND g.code_sh = t.code_sh AND g.code_b = t.code_b AND g.code_da = t.code_da AND g.code_dy = t.code_dy)
+FROM dbo.tafsili_hasab AS t
+     LEFT OUTER JOIN dbo.kol_hasab AS k ON k.salmali = t.salmali AND k.code_g = t.code_g AND k.code_k = t.code_k AND k.code_a = t.code_a AND k.code_sh = t.code_sh AND k.code_b = t.code_b AND k.code_da = t.code_da AND k.code_dy = t.code_dy
+     LEFT OUTER JOIN dbo.moein_hasab AS m ON m.salmali = t.salmali AND m.code_g = t.code_g AND m.code_k = t.code_k AND m.code_m = t.code_m AND m.code_a = t.code_a AND m.code_sh = t.code_sh AND m.code_b = t.code_b AND m.code_da = t.code_da AND m.code_dy = t.code_dy
+UNION ALL
+SELECT t2.salmali, t2.code_g, t2.code_k, t2.code_m, t2.code_t, t2.code_t2, t2.name_t2, t2.code_h, t2.code_a, t2.code_sh, t2.code_b, t2.code_da, t2.code_dy, k.code_h, k.name_k,
+       m.code_h, m.name_m, t.code_h, t.name_t, t2.code_h, t2.name_t2, 0,
+       (SELECT TOP (1) g.name_g FROM dbo.goroh_hasab AS g WHERE g.salmali = t2.salmali AND g.code_g = t2.code_g AND g.code_a = t2.code_a AND g.code_sh = t2.code_sh AND g.code_b = t2.code_b AND g.code_da = t2.code_da AND g.code_dy = t2.code_dy)
+FROM dbo.tafsili_hasab2 AS t2
+     LEFT OUTER JOIN dbo.kol_hasab AS k ON k.salmali = t2.salmali AND k.code_g = t2.code_g AND k.code_k = t2.code_k AND k.code_a = t2.code_a AND k.code_sh = t2.code_sh AND k.code_b = t2.code_b AND k.code_da = t2.code_da AND k.code_dy = t2.code_dy
+     LEFT OUTER JOIN dbo.moein_hasab AS m ON m.salmali = t2.salmali AND m.code_g = t2.code_g AND m.code_k = t2.code_k AND m.code_m = t2.code_m AND m.code_a = t2.code_a AND m.code_sh = t2.code_sh AND m.code_b = t2.code_b AND m.code_da = t2.code_da AND m.code_dy = t2.code_dy
+     LEFT OUTER JOIN dbo.tafsili_hasab AS t ON t.salmali = t2.salmali AND t.code_g = t2.code_g AND t.code_k = t2.code_k AND t.code_m = t2.code_m
+        AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
+GO
+
+-- Views the code reads but never creates or writes, written from their callers: the table
+-- the view shows (b) with the further columns the callers read, looked up where a table holds them.
+
+CREATE VIEW [dbo].[AddressAllShow] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [email],
+       CAST(NULL AS nvarchar(50)) AS [Mobile],
+       CAST(NULL AS nvarchar(200)) AS [name_shahr],
+       CAST(NULL AS nvarchar(50)) AS [tel]
+FROM dbo.[AddressAll] AS b
+GO
+
+CREATE VIEW [dbo].[boje_aSho] AS
+SELECT b.*
+FROM dbo.[boje_a] AS b
+GO
+
+CREATE VIEW [dbo].[budje_pishnahadi_daramad_sh] AS
+SELECT b.*
+FROM dbo.[budje_pishnahadi_daramad] AS b
+GO
+
+CREATE VIEW [dbo].[budje_pishnahadi_daramad_shO] AS
+SELECT b.*
+FROM dbo.[budje_pishnahadi_daramad] AS b
+GO
+
+CREATE VIEW [dbo].[budje_pishnahadi_daramadi_a] AS
+SELECT b.*
+FROM dbo.[budje_pishnahadi_daramad] AS b
+GO
+
+CREATE VIEW [dbo].[budje_pishnahadi_hazineomrani_amaliatproge_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(200)) AS [ms_name_amaliat],
+       CAST(NULL AS nvarchar(200)) AS [ms_name_vahed],
+       CAST(NULL AS nvarchar(200)) AS [mt_name_amaliat],
+       CAST(NULL AS nvarchar(200)) AS [mt_name_vahed],
+       CAST(NULL AS nvarchar(200)) AS [pi_name_amaliat],
+       CAST(NULL AS nvarchar(200)) AS [pi_name_vahed]
+FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
+GO
+
+CREATE VIEW [dbo].[d_bigani_name_varde] AS
+SELECT b.*,
+       CAST(NULL AS numeric(18, 0)) AS [code],
+       CAST(NULL AS nvarchar(50)) AS [code_dabirkhane],
+       CAST(NULL AS nvarchar(50)) AS [code_dore],
+       CAST(NULL AS nvarchar(200)) AS [code_name],
+       CAST(NULL AS nvarchar(10)) AS [date_b],
+       CAST(NULL AS int) AS [id_bigani],
+       CAST(NULL AS nvarchar(50)) AS [sh_sabt]
+FROM dbo.[d_bigani] AS b
+GO
+
+CREATE VIEW [dbo].[d_erja_name_ashkhas] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_shakhs]
+FROM dbo.[d_erja_name] AS b
+GO
+
+CREATE VIEW [dbo].[daramad_show] AS
+SELECT b.*
+FROM dbo.[daramad1] AS b
+GO
+
+CREATE VIEW [dbo].[daryaft1_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
+       CAST(NULL AS nvarchar(200)) AS [name_daramad],
+       CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
+       CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
+       CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande]
+FROM dbo.[daryaft1] AS b
+GO
+
+CREATE VIEW [dbo].[daryaft2tarikhtagir_show_max] AS
+SELECT b.*
+FROM dbo.[daryaft2tarikhtagir] AS b
+GO
+
+CREATE VIEW [dbo].[daryaft_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_g_daramad_r],
+       (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_b] = b.[code_b] AND x.[code_d] = b.[code_d] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] AND x.[code_sh] = b.[code_sh] AND x.[salmali] = b.[salmali]) AS [code_gv_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramad_r],
+       CAST(NULL AS nvarchar(50)) AS [code_h_h_a],
+       CAST(NULL AS nvarchar(50)) AS [code_h_t_a],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_h_a],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_t_a],
+       CAST(NULL AS nvarchar(50)) AS [code_k_daramad_r],
+       CAST(NULL AS nvarchar(50)) AS [code_m_daramad_r],
+       CAST(NULL AS nvarchar(50)) AS [code_t2_daramad_r],
+       CAST(NULL AS nvarchar(50)) AS [code_t_daramad_r],
+       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_b] = b.[code_b] AND x.[code_d] = b.[code_d] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] AND x.[code_sh] = b.[code_sh] AND x.[salmali] = b.[salmali]) AS [code_zv_daramad],
+       CAST(NULL AS nvarchar(10)) AS [datetavafogi],
+       CAST(NULL AS nvarchar(50)) AS [mablag_chek_daramad_r],
+       CAST(NULL AS nvarchar(200)) AS [name_bank_shobe],
+       CAST(NULL AS nvarchar(200)) AS [name_h_daramad_r],
+       CAST(NULL AS nvarchar(200)) AS [name_h_h_a],
+       CAST(NULL AS nvarchar(200)) AS [name_h_t_a],
+       CAST(NULL AS nvarchar(200)) AS [name_h_zv_h_a],
+       CAST(NULL AS nvarchar(200)) AS [name_h_zv_t_a]
+FROM dbo.[daryaft2] AS b
+GO
+
+CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+FROM dbo.[ertabat_groh_vabaste] AS b
+GO
+
+CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       (SELECT TOP (1) x.[name_groh] FROM dbo.[code_hasabvabaste] AS x WHERE x.[code_groh] = b.[code_groh] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_groh],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+FROM dbo.[ertabat_zirgroh_vabaste] AS b
+GO
+
+CREATE VIEW [dbo].[FishShow] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_gb],
+       CAST(NULL AS nvarchar(50)) AS [code_hb],
+       CAST(NULL AS int) AS [code_kb],
+       CAST(NULL AS int) AS [code_mb],
+       CAST(NULL AS int) AS [code_t2b],
+       CAST(NULL AS int) AS [code_tb],
+       CAST(NULL AS nvarchar(50)) AS [MablageFish],
+       CAST(NULL AS nvarchar(50)) AS [ShomareFish]
+FROM dbo.[Fish] AS b
+GO
+
+CREATE VIEW [dbo].[goroh_hasab_a] AS
+SELECT b.*
+FROM dbo.[goroh_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[goroh_hasab_mali] AS
+SELECT b.*
+FROM dbo.[goroh_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[kol_hasab_a] AS
+SELECT b.*
+FROM dbo.[kol_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[moshakhasat_bank_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(500)) AS [adress],
+       CAST(NULL AS nvarchar(50)) AS [Expr1],
+       CAST(NULL AS nvarchar(50)) AS [Expr2],
+       CAST(NULL AS nvarchar(50)) AS [fax],
+       CAST(NULL AS nvarchar(200)) AS [name],
+       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
+       CAST(NULL AS nvarchar(50)) AS [tel]
+FROM dbo.[moshakhasat_bank] AS b
+GO
+
+CREATE VIEW [dbo].[nagde_vagozari_bank_max] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_h_bank],
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
+       CAST(NULL AS nvarchar(200)) AS [name_h_bank],
+       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+FROM dbo.[nagde_vagozari_bank] AS b
+GO
+
+CREATE VIEW [dbo].[nagde_vagozari_bank_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
+       CAST(NULL AS numeric(15, 0)) AS [mablag_chek],
+       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+FROM dbo.[nagde_vagozari_bank] AS b
+GO
+
+CREATE VIEW [dbo].[nagde_vagozari_daryafty1_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_hb],
+       CAST(NULL AS nvarchar(200)) AS [name_hb],
+       CAST(NULL AS bit) AS [Sabt]
+FROM dbo.[nagde_vagozari_daryafty1] AS b
+GO
+
+CREATE VIEW [dbo].[nagde_vagozari_daryafty_show] AS
+SELECT b.*,
+       CAST(NULL AS smallint) AS [id],
+       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
+FROM dbo.[nagde_vagozari_daryafty1] AS b
+GO
+
+CREATE VIEW [dbo].[p_As_Pardakht_alalhasab_show] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_g],
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS int) AS [code_k],
+       CAST(NULL AS int) AS [code_m],
+       CAST(NULL AS int) AS [code_t],
+       CAST(NULL AS nvarchar(50)) AS [family_p],
+       CAST(NULL AS nvarchar(200)) AS [name_h],
+       (SELECT TOP (1) x.[name_p] FROM dbo.[d_vorod_show] AS x WHERE x.[code_p] = b.[code_p]) AS [name_p]
+FROM dbo.[p_As_Pardakht_alalhasab] AS b
+GO
+
+CREATE VIEW [dbo].[p_av_moarefi_eydi_show] AS
+SELECT b.*,
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS nvarchar(200)) AS [name_h]
+FROM dbo.[p_av_moarefi_Eydi] AS b
+GO
+
+CREATE VIEW [dbo].[p_av_moarefi_mazaya_show] AS
+SELECT b.*
+FROM dbo.[p_av_moarefi_mazaya] AS b
+GO
+
+CREATE VIEW [dbo].[p_av_moarefi_morakhasi_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [mabna],
+       CAST(NULL AS nvarchar(50)) AS [mahe_ejra_karkard],
+       CAST(NULL AS nvarchar(50)) AS [noe_estekhdam],
+       CAST(NULL AS nvarchar(50)) AS [sale_ejra_karkard]
+FROM dbo.[p_av_moarefi_morakhasi] AS b
+GO
+
+CREATE VIEW [dbo].[p_av_moarefi_Sanavat_show] AS
+SELECT b.*,
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS nvarchar(200)) AS [name_h]
+FROM dbo.[p_av_moarefi_Sanavat] AS b
+GO
+
+CREATE VIEW [dbo].[p_av_moarefi_vam_show] AS
+SELECT b.*,
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS nvarchar(200)) AS [name_h]
+FROM dbo.[p_av_moarefi_vam] AS b
+GO
+
+CREATE VIEW [dbo].[p_bank_show] AS
+SELECT b.*,
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS nvarchar(200)) AS [name_h],
+       (SELECT TOP (1) x.[name_sazeman] FROM dbo.[p_sazeman] AS x WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_sazeman],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe],
+       CAST(NULL AS int) AS [salmali],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+FROM dbo.[p_bank] AS b
+GO
+
+CREATE VIEW [dbo].[p_ep_bank_show] AS
+SELECT b.*,
+       (SELECT TOP (1) x.[name_sazeman] FROM dbo.[p_sazeman] AS x WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_sazeman],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+FROM dbo.[p_ep_Bank] AS b
+GO
+
+CREATE VIEW [dbo].[p_ep_maliat_show] AS
+SELECT b.*,
+       (SELECT TOP (1) x.[name_raste] FROM dbo.[p_raste] AS x WHERE x.[code_raste] = b.[code_raste] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_raste]
+FROM dbo.[p_ep_maliat] AS b
+GO
+
+CREATE VIEW [dbo].[p_ep_sabege_datagrid_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(200)) AS [name_post]
+FROM dbo.[p_ep_sabege] AS b
+GO
+
+CREATE VIEW [dbo].[p_ep_tahsilat_show] AS
+SELECT b.*,
+       (SELECT TOP (1) x.[name_madrak] FROM dbo.[p_madrak] AS x WHERE x.[code_madrak] = b.[code_madrak] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_madrak],
+       (SELECT TOP (1) x.[name_reshte] FROM dbo.[p_reshte] AS x WHERE x.[code_reshte] = b.[code_reshte] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_reshte],
+       (SELECT TOP (1) x.[name_shahr] FROM dbo.[p_shahr] AS x WHERE x.[code_shahr] = b.[code_shahr] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shahr]
+FROM dbo.[p_ep_tahsilat] AS b
+GO
+
+CREATE VIEW [dbo].[p_estekhdamShow] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_kargah],
+       CAST(NULL AS nvarchar(50)) AS [code_shobe_bimedarmani],
+       (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimealborz],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimebazneshastagi],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedana],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedarmani],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_daraye],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_taminajtamai],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimealborz],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimebazneshastagi],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimedana],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_daraye],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_taminajtamai]
+FROM dbo.[p_estekhdam] AS b
+GO
+
+CREATE VIEW [dbo].[p_etelaate_maliat_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(200)) AS [name_moadi],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+FROM dbo.[p_etelaate_maliat] AS b
+GO
+
+CREATE VIEW [dbo].[p_etlate_persnel_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(200)) AS [name_shahr_sodor],
+       CAST(NULL AS nvarchar(200)) AS [name_shahr_tavalod]
+FROM dbo.[p_etlate_persnel] AS b
+GO
+
+CREATE VIEW [dbo].[p_Ev_Ahkam_Sayer_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_shobe_bimedarmani],
+       (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimealborz],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimebazneshastagi],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedana],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedarmani],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_daraye],
+       CAST(NULL AS nvarchar(200)) AS [name_shobe_taminajtamai],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimealborz],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimebazneshastagi],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimedana],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_daraye],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_taminajtamai]
+FROM dbo.[p_Ev_Ahkam_Sayer] AS b
+GO
+
+CREATE VIEW [dbo].[p_jadvale_maliati_show] AS
+SELECT b.*,
+       (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati]
+FROM dbo.[p_jadvale_maliati] AS b
+GO
+
+CREATE VIEW [dbo].[p_jadvale_peyvast_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_peyvast],
+       CAST(NULL AS nvarchar(50)) AS [mablag_az],
+       CAST(NULL AS nvarchar(50)) AS [mablag_mashmul],
+       CAST(NULL AS nvarchar(50)) AS [mablag_ta],
+       CAST(NULL AS nvarchar(50)) AS [maliat_joz],
+       CAST(NULL AS nvarchar(50)) AS [nerkh]
+FROM dbo.[p_jadvale_peyvast] AS b
+GO
+
+CREATE VIEW [dbo].[p_kargah_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(200)) AS [name_shobe],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+FROM dbo.[p_kargah] AS b
+GO
+
+CREATE VIEW [dbo].[p_khadamat_darmani_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [a1],
+       CAST(NULL AS nvarchar(50)) AS [a2],
+       CAST(NULL AS nvarchar(50)) AS [b1],
+       CAST(NULL AS nvarchar(50)) AS [b2]
+FROM dbo.[p_khadamat_darmani] AS b
+GO
+
+CREATE VIEW [dbo].[p_M_MamoriyatSandHogog] AS
+SELECT b.*,
+       CAST(NULL AS char(10)) AS [code_a],
+       CAST(NULL AS char(10)) AS [code_b],
+       CAST(NULL AS char(10)) AS [code_da],
+       CAST(NULL AS nvarchar(50)) AS [code_dy],
+       CAST(NULL AS nvarchar(50)) AS [code_estekhdam],
+       CAST(NULL AS int) AS [code_g],
+       CAST(NULL AS nvarchar(50)) AS [code_hv],
+       CAST(NULL AS int) AS [code_k],
+       CAST(NULL AS int) AS [code_m],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS char(10)) AS [code_sh],
+       CAST(NULL AS int) AS [code_t],
+       CAST(NULL AS int) AS [code_t2],
+       CAST(NULL AS nvarchar(50)) AS [code_v1],
+       CAST(NULL AS nvarchar(50)) AS [code_v2],
+       CAST(NULL AS nvarchar(50)) AS [MabBad],
+       CAST(NULL AS nvarchar(50)) AS [MabBas],
+       CAST(NULL AS nvarchar(200)) AS [name_hv],
+       CAST(NULL AS smallint) AS [noe]
+FROM dbo.[p_M_Mamoriyat] AS b
+GO
+
+CREATE VIEW [dbo].[p_M_Mohasebe_Moavage_sanad_hoGOg] AS
+SELECT b.*
+FROM dbo.[p_M_Mohasebe_Moavage] AS b
+GO
+
+CREATE VIEW [dbo].[p_poste_sazemani_datagrid_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [vahed_sazemani]
+FROM dbo.[p_poste_sazemani] AS b
+GO
+
+CREATE VIEW [dbo].[p_sazeman_show] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_g],
+       CAST(NULL AS int) AS [code_k],
+       CAST(NULL AS int) AS [code_m],
+       CAST(NULL AS int) AS [code_t],
+       CAST(NULL AS int) AS [code_t2],
+       CAST(NULL AS nvarchar(50)) AS [code_v1],
+       CAST(NULL AS nvarchar(50)) AS [code_v2],
+       (SELECT TOP (1) x.[name_shobe] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
+       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+FROM dbo.[p_sazeman] AS b
+GO
+
+CREATE VIEW [dbo].[p_shahr_show] AS
+SELECT b.*,
+       (SELECT TOP (1) x.[name_keshvar] FROM dbo.[p_keshvar] AS x WHERE x.[code_keshvar] = b.[code_keshvar] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_keshvar],
+       (SELECT TOP (1) x.[name_ostan] FROM dbo.[p_ostan] AS x WHERE x.[code_ostan] = b.[code_ostan] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_ostan]
+FROM dbo.[p_shahr] AS b
+GO
+
+CREATE VIEW [dbo].[p_shobe_show] AS
+SELECT b.*,
+       CAST(NULL AS char(20)) AS [code_h],
+       CAST(NULL AS nvarchar(200)) AS [name_h],
+       CAST(NULL AS int) AS [salmali]
+FROM dbo.[p_shobe] AS b
+GO
+
+CREATE VIEW [dbo].[pardakht1_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_g_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_g_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_gv_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_k_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_k_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_m_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_m_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_t2_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_t2_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [code_t_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_t_daryaftkonande],
+       CAST(NULL AS int) AS [code_zv_daramad],
+       CAST(NULL AS nvarchar(50)) AS [code_zv_daryaftkonande],
+       CAST(NULL AS nvarchar(10)) AS [date_fish],
+       CAST(NULL AS nvarchar(50)) AS [kolbadahi],
+       CAST(NULL AS nvarchar(50)) AS [nagde],
+       CAST(NULL AS nvarchar(200)) AS [name_daramad],
+       CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
+       CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
+       CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande],
+       CAST(NULL AS nvarchar(50)) AS [sh_phish],
+       CAST(NULL AS nvarchar(50)) AS [sh_phish1],
+       CAST(NULL AS nvarchar(50)) AS [shomare_parvand1],
+       CAST(NULL AS nvarchar(50)) AS [tasgit]
+FROM dbo.[pardakht1] AS b
+GO
+
+CREATE VIEW [dbo].[pardakht_daramad_max] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
+       CAST(NULL AS nvarchar(50)) AS [CodeVabaste],
+       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+FROM dbo.[pardakht_daramad] AS b
+GO
+
+CREATE VIEW [dbo].[pardakht_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_g_daramad_r]
+FROM dbo.[pardakht2] AS b
+GO
+
+CREATE VIEW [dbo].[PardakhtAmaliyat_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(10)) AS [date_chek],
+       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
+FROM dbo.[PardakhtAmaliyat1] AS b
+GO
+
+CREATE VIEW [dbo].[sanad2show] AS
+SELECT b.*
+FROM dbo.[sanad2] AS b
+GO
+
+CREATE VIEW [dbo].[shobe_show] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [code_ba],
+       CAST(NULL AS nvarchar(200)) AS [name],
+       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
+       CAST(NULL AS nvarchar(100)) AS [name_k]
+FROM dbo.[shobe] AS b
+GO
+
+CREATE VIEW [dbo].[tafsili_hasab2_a] AS
+SELECT b.*
+FROM dbo.[tafsili_hasab2] AS b
+GO
+
+CREATE VIEW [dbo].[tafsili_hasab_a] AS
+SELECT b.*
+FROM dbo.[tafsili_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_AvalDore] AS
+SELECT b.*,
+       CAST(NULL AS smallint) AS [Avarez],
+       CAST(NULL AS nvarchar(50)) AS [Bedehi],
+       CAST(NULL AS nvarchar(10)) AS [DateDaryaft],
+       CAST(NULL AS nvarchar(200)) AS [LastName],
+       CAST(NULL AS nvarchar(200)) AS [name],
+       CAST(NULL AS nvarchar(50)) AS [Talab]
+FROM dbo.[View_Khanevar] AS b
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_Parvane] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [IdParvane]
+FROM dbo.[View_Khanevar] AS b
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_RizMohasebat] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(50)) AS [BedehiGabli],
+       CAST(NULL AS nvarchar(10)) AS [DateDaryaft],
+       CAST(NULL AS nvarchar(10)) AS [DateMohasebe],
+       CAST(NULL AS numeric(18, 0)) AS [IdAvarez],
+       CAST(NULL AS int) AS [IdGabz],
+       CAST(NULL AS int) AS [IdMohasebe],
+       CAST(NULL AS int) AS [IdRiz],
+       CAST(NULL AS nvarchar(200)) AS [LastName],
+       CAST(NULL AS nvarchar(50)) AS [MablaghAvarez],
+       CAST(NULL AS nvarchar(50)) AS [Moavaghe],
+       CAST(NULL AS nvarchar(200)) AS [name],
+       CAST(NULL AS numeric(15, 2)) AS [Takhfif],
+       CAST(NULL AS nvarchar(50)) AS [TalabGabli]
+FROM dbo.[View_Khanevar] AS b
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_Zamin_AmKh_AmOm] AS
+SELECT b.*,
+       CAST(NULL AS nvarchar(500)) AS [AddressZamin],
+       CAST(NULL AS nvarchar(50)) AS [CodeAmKh],
+       CAST(NULL AS int) AS [IdFard],
+       CAST(NULL AS nvarchar(50)) AS [MasahatArseZ],
+       CAST(NULL AS nvarchar(50)) AS [MasahatAyanZ],
+       CAST(NULL AS nvarchar(50)) AS [parvaneDarad]
+FROM dbo.[View_Khanevar] AS b
+GO
+
+CREATE VIEW [dbo].[View_Khanevar_Zamin_AmOm] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [IdAm]
+FROM dbo.[View_Khanevar] AS b
+GO
+
+CREATE VIEW [dbo].[vosol_bargashti_show] AS
+SELECT b.*,
+       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
+FROM dbo.[vosol_bargashti1] AS b
 GO
 

@@ -151,41 +151,6 @@ CREATE TABLE [dbo].[chek_bargashty_shercat] (
 )
 GO
 
-CREATE TABLE [dbo].[chek_date_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_m] (
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_sh] (
-    [date_chek] nvarchar(10) NULL,
-    [salmali] int NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [Vazeyat] nvarchar(20) NULL
-)
-GO
-
 CREATE TABLE [dbo].[chek_nazde_bank] (
     [salmali] int NULL,
     [r] int NULL,
@@ -308,50 +273,6 @@ CREATE TABLE [dbo].[chek_vosoly_moshtary] (
     [name_bank] nvarchar(200) NULL,
     [code_k_b] nvarchar(50) NULL,
     [code_m_b] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftar_amval] (
-    [sh_amval] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [name_a] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [date_g] nvarchar(10) NULL,
-    [code_k] int NULL,
-    [code_g_k] int NULL,
-    [code_m_k] int NULL,
-    [name_k] nvarchar(100) NULL,
-    [tadad_g] nvarchar(50) NULL,
-    [mab_v_g] int NULL,
-    [sh_darkhast] numeric(6, 0) NULL,
-    [code_h] char(20) NULL,
-    [date_h] nvarchar(10) NULL,
-    [tadad_h] nvarchar(50) NULL,
-    [mab_v_h] int NULL,
-    [Sath] nvarchar(50) NULL,
-    [code_m_m] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [code_f] int NULL,
-    [date_f] nvarchar(10) NULL,
-    [sh_soratjalase] nvarchar(50) NULL,
-    [Mab] numeric(18, 0) NULL,
-    [mojode] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftarrozname] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr3] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Expr2] nvarchar(50) NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sabt_gati] int NULL,
-    [code] numeric(18, 0) NULL
 )
 GO
 
@@ -565,30 +486,6 @@ CREATE TABLE [dbo].[entegal_anbar_m] (
     [code_k_g] int NULL DEFAULT ((0)),
     [code_k_k] int NULL DEFAULT ((0)),
     [Sabt] bit NULL DEFAULT ((0))
-)
-GO
-
-CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
-    [code_zirgroh] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_groh] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_v] nvarchar(50) NULL,
-    [ertabat] int NULL,
-    [code_m1] int NULL,
-    [code_m3] int NULL,
-    [name_groh] nvarchar(200) NULL,
-    [gofl] int NULL
 )
 GO
 
@@ -998,24 +895,8 @@ CREATE TABLE [dbo].[kala] (
 )
 GO
 
-CREATE TABLE [dbo].[Kala_entagal_amval_show] (
-    [code_h_k] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_k_k] int NULL,
-    [code_m_k] int NULL,
-    [mab_v] float NULL,
-    [vahad] nvarchar(50) NULL,
-    [sh_amval] numeric(18, 0) NULL
-)
-GO
-
 CREATE TABLE [dbo].[mab] (
     [Mab] numeric(18, 0) NULL
-)
-GO
-
-CREATE TABLE [dbo].[mab_kardaks1] (
-    [Expr1] nvarchar(50) NULL
 )
 GO
 
@@ -1109,18 +990,6 @@ CREATE TABLE [dbo].[mojode_aval_dore_m] (
 )
 GO
 
-CREATE TABLE [dbo].[moro_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[moror_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[moror_dasta_chek] (
     [salmali] int NULL,
     [code_hb] nvarchar(50) NULL,
@@ -1158,17 +1027,6 @@ CREATE TABLE [dbo].[moror_dasta_chek] (
     [daryaftkonandehh] nvarchar(300) NULL,
     [vazeatd] nvarchar(1) NULL,
     [Date] char(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[moshakhasat_b] (
-    [name_b] nvarchar(200) NULL,
-    [name_sh] nvarchar(200) NULL,
-    [noe_hasab] nvarchar(50) NULL,
-    [sh_hasab] nvarchar(50) NULL,
-    [code1] nvarchar(50) NULL,
-    [code2] nvarchar(50) NULL,
-    [salmali] int NULL
 )
 GO
 
@@ -1333,17 +1191,6 @@ CREATE TABLE [dbo].[pish_farz] (
 )
 GO
 
-CREATE TABLE [dbo].[rozname_moin] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr2] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_hasab] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[sabt_asnad] (
     [forosh_ba_mojode_manfi] nvarchar(50) NULL,
     [sarrasid_chek_m] nvarchar(50) NULL,
@@ -1472,13 +1319,6 @@ CREATE TABLE [dbo].[sanad2] (
 )
 GO
 
-CREATE TABLE [dbo].[sanad_1] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[sharcat] (
     [name] nvarchar(200) NULL,
     [astan] nvarchar(50) NULL,
@@ -1561,28 +1401,6 @@ CREATE TABLE [dbo].[vorod] (
 )
 GO
 
-CREATE TABLE [dbo].[yaft_sanad_kol] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [mablag_bas] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [r] int NULL,
-    [Date] char(10) NULL,
-    [code_hasab] int NULL,
-    [name2] nvarchar(200) NULL,
-    [sharh_artical] nvarchar(500) NULL,
-    [code] numeric(18, 0) NULL,
-    [code2] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sh_atf] int NULL,
-    [noe_atf] nvarchar(50) NULL,
-    [sabt_gati] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[zirgroh_vabaste] (
     [salmali] int NULL,
     [code_m] int NULL,
@@ -1605,9 +1423,189 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [adamchapgovahi] int NULL DEFAULT ((0)),
     [PrintOragM] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
-    [Darsadkhak] nvarchar(50) NULL,
-    [code_t2] int NULL DEFAULT ((0)),
-    [name_t2] nvarchar(200) NULL
+    [Darsadkhak] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_date_daryaft] (
+    [code_d] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_date_pardakht] (
+    [code_p] nvarchar(20) NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_date_sanad] (
+    [code_s] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_kol_m] (
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[chek_kol_sh] (
+    [date_chek] nvarchar(10) NULL,
+    [salmali] int NULL,
+    [sh_chek] nvarchar(50) NULL,
+    [mablag] numeric(18, 0) NULL,
+    [Vazeyat] nvarchar(20) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftar_amval] (
+    [sh_amval] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [code_a] char(10) NULL,
+    [name_a] nvarchar(200) NULL,
+    [code_g] int NULL,
+    [date_g] nvarchar(10) NULL,
+    [code_k] int NULL,
+    [code_g_k] int NULL,
+    [code_m_k] int NULL,
+    [name_k] nvarchar(100) NULL,
+    [tadad_g] nvarchar(50) NULL,
+    [mab_v_g] int NULL,
+    [sh_darkhast] numeric(6, 0) NULL,
+    [code_h] char(20) NULL,
+    [date_h] nvarchar(10) NULL,
+    [tadad_h] nvarchar(50) NULL,
+    [mab_v_h] int NULL,
+    [Sath] nvarchar(50) NULL,
+    [code_m_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [noe] smallint NULL,
+    [code_f] int NULL,
+    [date_f] nvarchar(10) NULL,
+    [sh_soratjalase] nvarchar(50) NULL,
+    [Mab] numeric(18, 0) NULL,
+    [mojode] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[daftarrozname] (
+    [Expr1] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [Expr3] numeric(18, 0) NULL,
+    [code_s] int NULL,
+    [Expr2] nvarchar(50) NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sabt] bit NULL,
+    [sabt_gati] int NULL,
+    [code] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
+    [code_zirgroh] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [code_groh] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_v] nvarchar(50) NULL,
+    [ertabat] int NULL,
+    [code_m1] int NULL,
+    [code_m3] int NULL,
+    [name_groh] nvarchar(200) NULL,
+    [gofl] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[Kala_entagal_amval_show] (
+    [code_h_k] nvarchar(50) NULL,
+    [name_k] nvarchar(100) NULL,
+    [code_k_k] int NULL,
+    [code_m_k] int NULL,
+    [mab_v] float NULL,
+    [vahad] nvarchar(50) NULL,
+    [sh_amval] numeric(18, 0) NULL
+)
+GO
+
+CREATE TABLE [dbo].[mab_kardaks1] (
+    [Expr1] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[moro_pardakht] (
+    [code_p] nvarchar(20) NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[moror_daryaft] (
+    [code_d] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[moshakhasat_b] (
+    [name_b] nvarchar(200) NULL,
+    [name_sh] nvarchar(200) NULL,
+    [noe_hasab] nvarchar(50) NULL,
+    [sh_hasab] nvarchar(50) NULL,
+    [code1] nvarchar(50) NULL,
+    [code2] nvarchar(50) NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[rozname_moin] (
+    [Expr1] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [Expr2] numeric(18, 0) NULL,
+    [code_s] int NULL,
+    [Date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_hasab] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[sanad_1] (
+    [mablag_bad] numeric(18, 0) NULL,
+    [code_s] int NULL,
+    [salmali] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[yaft_sanad_kol] (
+    [mablag_bad] numeric(18, 0) NULL,
+    [salmali] int NULL,
+    [mablag_bas] numeric(18, 0) NULL,
+    [code_s] int NULL,
+    [r] int NULL,
+    [Date] char(10) NULL,
+    [code_hasab] int NULL,
+    [name2] nvarchar(200) NULL,
+    [sharh_artical] nvarchar(500) NULL,
+    [code] numeric(18, 0) NULL,
+    [code2] nvarchar(50) NULL,
+    [noe] smallint NULL,
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Sabt] bit NULL,
+    [sh_atf] int NULL,
+    [noe_atf] nvarchar(50) NULL,
+    [sabt_gati] int NULL
 )
 GO
 
