@@ -1236,81 +1236,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_jam] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [mab_boje_p] numeric(18, 0) NULL,
-    [mab_boje_m] numeric(18, 0) NULL,
-    [mab_boje_motamem_p] numeric(18, 0) NULL,
-    [mab_boje_motamem] numeric(18, 0) NULL,
-    [SabtOs] nvarchar(50) NULL,
-    [SabtSh] int NULL,
-    [SabtBa] nvarchar(50) NULL,
-    [SabtDa] nvarchar(50) NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[Codeing_t2] (
-    [name_t2] nvarchar(200) NULL,
-    [CodeA] nvarchar(50) NULL,
-    [CodeSh] nvarchar(50) NULL,
-    [CodeB] nvarchar(50) NULL,
-    [CodeDa] nvarchar(50) NULL,
-    [CodeDy] int NULL,
-    [codeg] nvarchar(50) NULL,
-    [codek] nvarchar(50) NULL,
-    [CodeM] nvarchar(50) NULL,
-    [codet1] nvarchar(50) NULL,
-    [codet2] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [name_t2] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h] nvarchar(50) NULL,
-    [name_h] nvarchar(200) NULL,
-    [Sabt] bit NULL,
-    [name_g] nvarchar(200) NULL
-)
-GO
-
 CREATE VIEW [dbo].[serch_hasabHazine] AS  SELECT        Salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, code_h, name_h, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2 FROM            dbo.serch_hasab WHERE        (code_g = '7') AND (code_k = 1 OR       code_k = 2) AND (code_t2 > 0) AND (code_dy = '00')
 GO
 
@@ -1320,23 +1245,125 @@ GO
 CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@date char(10),@Id int) AS SELECT        dbo.budje_pishnahadi_daramad_show.code_g, dbo.budje_pishnahadi_daramad_show.code_k, dbo.budje_pishnahadi_daramad_show.code_m, dbo.budje_pishnahadi_daramad_show.code_t,  dbo.budje_pishnahadi_daramad_show.code_t2, dbo.budje_pishnahadi_daramad_show.code_hk, dbo.budje_pishnahadi_daramad_show.name_k, dbo.budje_pishnahadi_daramad_show.code_hm,    dbo.budje_pishnahadi_daramad_show.name_m, dbo.budje_pishnahadi_daramad_show.code_ht, dbo.budje_pishnahadi_daramad_show.name_t, dbo.budje_pishnahadi_daramad_show.code_h_t2,    dbo.budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) IS NOT NULL THEN round((sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) / 1000, 0)    ELSE 0 END AS jam_vosoli, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_p / 1000, 0)  ELSE 0 END AS mab_boje_p,    dbo.budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL    THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_m / 1000, 0)  ELSE 0 END AS mab_boje_m, dbo.budje_pishnahadi_daramad_show.sahm_jari_m,    CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem / 1000, 0)  ELSE 0 END AS mab_boje_motamem,    dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL     THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p / 1000, 0)  ELSE 0 END AS mab_boje_motamem_p, dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem_p,     dbo.budje_pishnahadi_daramad_show.SabtOs, dbo.budje_pishnahadi_daramad_show.SabtSh, dbo.budje_pishnahadi_daramad_show.SabtBa, dbo.budje_pishnahadi_daramad_show.SabtDa,     dbo.budje_pishnahadi_daramad_show.SabtDy, dbo.budje_pishnahadi_daramad_show.Sath, dbo.budje_pishnahadi_daramad_show.Id FROM            dbo.budje_pishnahadi_daramad_show LEFT OUTER JOIN    dbo.sanad_jam(@date, @Id) AS sanad_jam_1 ON dbo.budje_pishnahadi_daramad_show.Salmali = sanad_jam_1.salmali AND dbo.budje_pishnahadi_daramad_show.code_g = sanad_jam_1.code_g AND     dbo.budje_pishnahadi_daramad_show.code_k = sanad_jam_1.code_k AND dbo.budje_pishnahadi_daramad_show.code_m = sanad_jam_1.code_m AND     dbo.budje_pishnahadi_daramad_show.code_t = sanad_jam_1.code_t AND dbo.budje_pishnahadi_daramad_show.code_t2 = sanad_jam_1.code_t2 AND     dbo.budje_pishnahadi_daramad_show.code_a = sanad_jam_1.code_a AND dbo.budje_pishnahadi_daramad_show.code_sh = sanad_jam_1.code_sh AND    dbo.budje_pishnahadi_daramad_show.code_b = sanad_jam_1.code_b AND dbo.budje_pishnahadi_daramad_show.code_da = sanad_jam_1.code_da AND    dbo.budje_pishnahadi_daramad_show.code_dy = sanad_jam_1.code_dy AND  dbo.budje_pishnahadi_daramad_show.Id =@Id   WHERE        (dbo.budje_pishnahadi_daramad_show.Salmali = @sal) AND (dbo.budje_pishnahadi_daramad_show.code_g = '6') AND ( dbo.budje_pishnahadi_daramad_show.Id =@Id)
 GO
 
+-- ---------------------------------------------------------------------------------------------
+-- Views and routines SelbeTo reads in this database but never creates, written from its callers.
+-- The chart of accounts here is the uploaded Coding table (one row per account of every level).
+-- ---------------------------------------------------------------------------------------------
+
+-- The villages of the report scope chosen in SelbeTo (CalriRoRADSys.dbo.dehyarientekab, session Id)
+-- with the names of their province, county, district and rural district.
+CREATE VIEW [dbo].[dehyariShow] AS
+SELECT d.*, e.Id, e.Sath,
+       (SELECT TOP (1) o.name_a FROM CalriRoRADSys.dbo.Ostan AS o WHERE o.code_a = d.code_a) AS name_a,
+       (SELECT TOP (1) s.name_sh FROM CalriRoRADSys.dbo.shahrastan AS s WHERE s.code_a = d.code_a AND s.code_sh = d.code_sh) AS name_sh,
+       (SELECT TOP (1) b.name_b FROM CalriRoRADSys.dbo.bakhsh AS b WHERE b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b) AS name_b,
+       (SELECT TOP (1) a.name_da FROM CalriRoRADSys.dbo.dahastan AS a WHERE a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b
+            AND a.code_da = d.code_da) AS name_da
+FROM dbo.dehyari AS d INNER JOIN CalriRoRADSys.dbo.dehyarientekab AS e ON e.code_a = d.code_a AND e.code_sh = d.code_sh AND e.code_b = d.code_b AND e.code_da = d.code_da AND e.code_dy = d.code_dy
+GO
+
+-- Every account of Coding with the codes and names of the levels above it (SelbeTo's account
+-- picker and reports; Sabt = 0, the upper rows have 0 in the lower codes).
+CREATE VIEW [dbo].[serch_hasab] AS
+SELECT c.Salmali AS salmali, c.CodeG AS code_g, c.CodeK AS code_k, c.CodeM AS code_m, c.CodeT1 AS code_t, c.CodeT2 AS code_t2,
+       CASE WHEN c.CodeT2 > 0 THEN c.Name ELSE N'' END AS name_t2, CASE WHEN c.CodeT2 > 0 THEN c.CodeH ELSE '' END AS code_h_t2,
+       c.CodeA AS code_a, c.CodeSh AS code_sh, c.CodeB AS code_b, c.CodeDa AS code_da, c.CodeDy AS code_dy,
+       (SELECT TOP (1) k.CodeH FROM dbo.Coding AS k WHERE k.Salmali = c.Salmali AND k.CodeA = c.CodeA AND k.CodeSh = c.CodeSh AND k.CodeB = c.CodeB AND k.CodeDa = c.CodeDa AND k.CodeDy = c.CodeDy AND k.CodeG = c.CodeG AND k.CodeK = c.CodeK AND k.CodeM = 0) AS code_hk,
+       (SELECT TOP (1) k.Name FROM dbo.Coding AS k WHERE k.Salmali = c.Salmali AND k.CodeA = c.CodeA AND k.CodeSh = c.CodeSh AND k.CodeB = c.CodeB AND k.CodeDa = c.CodeDa AND k.CodeDy = c.CodeDy AND k.CodeG = c.CodeG AND k.CodeK = c.CodeK AND k.CodeM = 0) AS name_k,
+       (SELECT TOP (1) m.CodeH FROM dbo.Coding AS m WHERE m.Salmali = c.Salmali AND m.CodeA = c.CodeA AND m.CodeSh = c.CodeSh AND m.CodeB = c.CodeB AND m.CodeDa = c.CodeDa AND m.CodeDy = c.CodeDy AND m.CodeG = c.CodeG AND m.CodeK = c.CodeK AND m.CodeM = c.CodeM AND m.CodeM > 0 AND m.CodeT1 = 0) AS code_hm,
+       (SELECT TOP (1) m.Name FROM dbo.Coding AS m WHERE m.Salmali = c.Salmali AND m.CodeA = c.CodeA AND m.CodeSh = c.CodeSh AND m.CodeB = c.CodeB AND m.CodeDa = c.CodeDa AND m.CodeDy = c.CodeDy AND m.CodeG = c.CodeG AND m.CodeK = c.CodeK AND m.CodeM = c.CodeM AND m.CodeM > 0 AND m.CodeT1 = 0) AS name_m,
+       (SELECT TOP (1) t.CodeH FROM dbo.Coding AS t WHERE t.Salmali = c.Salmali AND t.CodeA = c.CodeA AND t.CodeSh = c.CodeSh AND t.CodeB = c.CodeB AND t.CodeDa = c.CodeDa AND t.CodeDy = c.CodeDy AND t.CodeG = c.CodeG AND t.CodeK = c.CodeK AND t.CodeM = c.CodeM AND t.CodeT1 = c.CodeT1 AND t.CodeT1 > 0 AND t.CodeT2 = 0) AS code_ht,
+       (SELECT TOP (1) t.Name FROM dbo.Coding AS t WHERE t.Salmali = c.Salmali AND t.CodeA = c.CodeA AND t.CodeSh = c.CodeSh AND t.CodeB = c.CodeB AND t.CodeDa = c.CodeDa AND t.CodeDy = c.CodeDy AND t.CodeG = c.CodeG AND t.CodeK = c.CodeK AND t.CodeM = c.CodeM AND t.CodeT1 = c.CodeT1 AND t.CodeT1 > 0 AND t.CodeT2 = 0) AS name_t,
+       c.CodeH AS code_h, c.Name AS name_h, ISNULL(c.Sabt, 0) AS Sabt,
+       (SELECT TOP (1) g.Name FROM dbo.Coding AS g WHERE g.Salmali = c.Salmali AND g.CodeA = c.CodeA AND g.CodeSh = c.CodeSh AND g.CodeB = c.CodeB AND g.CodeDa = c.CodeDa AND g.CodeDy = c.CodeDy AND g.CodeG = c.CodeG AND g.CodeK = 0) AS name_g
+FROM dbo.Coding AS c WHERE c.CodeK > 0
+GO
+
+-- Coding by level: kol, moein, tafsili and tafsili2 rows with the name under the level's name.
+CREATE VIEW [dbo].[Coding_kol] AS SELECT c.*, c.Name AS name_k FROM dbo.Coding AS c WHERE c.CodeK > 0 AND c.CodeM = 0
+GO
+CREATE VIEW [dbo].[Coding_moein] AS SELECT c.*, c.Name AS name_m FROM dbo.Coding AS c WHERE c.CodeM > 0 AND c.CodeT1 = 0
+GO
+CREATE VIEW [dbo].[Codein_t1] AS SELECT c.*, c.Name AS name_t FROM dbo.Coding AS c WHERE c.CodeT1 > 0 AND c.CodeT2 = 0
+GO
+CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
+GO
+
+-- Voucher lines with their header (SelbeTo's consolidated reports).
+CREATE VIEW [dbo].[sanad] AS
+SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
+       s2.code_t2, s2.code_goroh, s2.code_zirgoroh, s2.sharh_articl, s2.mab_bad, s2.mab_bas, s1.code_a, s1.code_sh, s1.code_b, s1.code_da, s1.code_dy
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s AND s2.code_a = s1.code_a AND s2.code_sh = s1.code_sh AND s2.code_b = s1.code_b AND s2.code_da = s1.code_da AND s2.code_dy = s1.code_dy
+GO
+
+-- Revenue budget lines of the villages in scope with the account names (tafrig_bodje_9, reports).
+CREATE VIEW [dbo].[budje_pishnahadi_daramad_show] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
+       s.code_h_t2, s.name_t2, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.mab_boje_p, b.sahm_jari, b.mab_boje_m, b.sahm_jari_m, b.mab_boje_motamem,
+       b.sahm_jarie_motamem, b.mab_boje_motamem_p, b.sahm_jarie_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy
+FROM dbo.budje_pishnahadi_daramad AS b
+     INNER JOIN dbo.dehyariShow AS d ON d.code_a = b.code_a AND d.code_sh = b.code_sh AND d.code_b = b.code_b AND d.code_da = b.code_da AND d.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+        AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+GO
+
+-- Current-expense budget lines of the villages in scope with the account names.
+CREATE VIEW [dbo].[budje_pishnahadi_hazinejari_show] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
+       s.code_h_t2, s.name_t2, s.code_h_t2 AS code_h, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab,
+       b.tadad_motamem, b.mab_motamem, b.tadad_motamem_p, b.mab_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy
+FROM dbo.budje_pishnahadi_hazinejari AS b
+     INNER JOIN dbo.dehyariShow AS d ON d.code_a = b.code_a AND d.code_sh = b.code_sh AND d.code_b = b.code_b AND d.code_da = b.code_da AND d.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+        AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+GO
+
+-- Revenue and expense budget amounts per account of the villages in scope, one shape for both
+-- (tafrig_bodje_10: approved mab_boje_m, proposed mab_boje_p, amended mab_boje_motamem(_p)).
+CREATE VIEW [dbo].[boje_jam] AS
+SELECT salmali, code_g, code_k, code_m, code_t, code_t2, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2,
+       code_a, code_sh, code_b, code_da, code_dy, mab_boje_p, mab_boje_m, mab_boje_motamem, mab_boje_motamem_p,
+       Id, Sath, sabtos, sabtsh, sabtba, sabtda, sabtdy
+FROM dbo.budje_pishnahadi_daramad_show
+UNION ALL
+SELECT salmali, code_g, code_k, code_m, code_t, code_t2, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2,
+       code_a, code_sh, code_b, code_da, code_dy, mab_pishnadi, mab_mosavab, mab_motamem, mab_motamem_p,
+       Id, Sath, sabtos, sabtsh, sabtba, sabtda, sabtdy
+FROM dbo.budje_pishnahadi_hazinejari_show
+GO
+
+-- Voucher totals per account up to @date (Shamsi yyyy/mm/dd), read by tafrig_bodje_9/10/11 joined on
+-- salmali, the account codes and the organisation codes. @Id is the caller's report scope; the
+-- company database holds one organisation, so it does not narrow anything here.
+CREATE FUNCTION [dbo].[sanad_jam] (@date char(10), @Id int) RETURNS table AS RETURN (
+SELECT sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
+       SUM(sanad2.mab_bad) AS mab_bad, SUM(sanad2.mab_bas) AS mab_bas,
+       sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy
+FROM dbo.sanad2 INNER JOIN dbo.sanad1 ON sanad1.salmali = sanad2.salmali AND sanad1.code_s = sanad2.code_s
+     AND sanad1.code_a = sanad2.code_a AND sanad1.code_sh = sanad2.code_sh AND sanad1.code_b = sanad2.code_b
+     AND sanad1.code_da = sanad2.code_da AND sanad1.code_dy = sanad2.code_dy
+WHERE sanad1.date_s <= @date
+  AND EXISTS (SELECT 1 FROM dbo.dehyariShow AS d WHERE d.Id = @Id AND d.code_a = sanad2.code_a AND d.code_sh = sanad2.code_sh
+        AND d.code_b = sanad2.code_b AND d.code_da = sanad2.code_da AND d.code_dy = sanad2.code_dy)
+GROUP BY sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
+         sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy)
+GO
+
+-- SelbeTo calls tafrig_bodje_11 but never creates or alters it here: calriro's own text of it.
+CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+GO
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 
-CREATE VIEW [dbo].[dehyariShow] AS
-SELECT b.*,
-       CAST(NULL AS smallint) AS [id],
-       CAST(NULL AS nvarchar(200)) AS [name_a],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[dasta_chek] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_b],
-       CAST(NULL AS nvarchar(200)) AS [name_da],
-       CAST(NULL AS nvarchar(200)) AS [name_sh]
-FROM dbo.[dehyari] AS b
+CREATE VIEW [dbo].[budje_pishnahadi_hazineomrani_manabetamin_show] AS
+SELECT b.*
+FROM dbo.[budje_pishnahadi_hazineomrani_manabetamin] AS b
 GO
 
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -1344,7 +1371,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 

@@ -5072,39 +5072,6 @@ CREATE TABLE [dbo].[arzesh_seting] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_jam] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_t2] int NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [mab_boje_p] numeric(18, 0) NULL,
-    [mab_boje_m] numeric(18, 0) NULL,
-    [mab_boje_motamem_p] numeric(18, 0) NULL,
-    [mab_boje_motamem] numeric(18, 0) NULL,
-    [SabtOs] nvarchar(50) NULL,
-    [SabtSh] int NULL,
-    [SabtBa] nvarchar(50) NULL,
-    [SabtDa] nvarchar(50) NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
     [salmali] int NULL,
     [code_a] char(10) NULL,
@@ -5933,9 +5900,8 @@ WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.cod
 GO
 
 -- Voucher totals per account up to @date (Shamsi yyyy/mm/dd), read by tafrig_bodje_9/10/11 joined on
--- salmali, the account codes and the organisation codes. @Id is the caller's report scope; the
--- company database holds one organisation, so it does not narrow anything here.
-CREATE FUNCTION [dbo].[sanad_jam] (@date char(10), @Id int) RETURNS table AS RETURN (
+-- salmali, the account codes and the organisation codes.
+CREATE FUNCTION [dbo].[sanad_jam] (@date char(10)) RETURNS table AS RETURN (
 SELECT sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
        SUM(sanad2.mab_bad) AS mab_bad, SUM(sanad2.mab_bas) AS mab_bas,
        sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy
@@ -6066,6 +6032,25 @@ FROM dbo.tafsili_hasab2 AS t2
         AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
 GO
 
+-- Revenue and expense budget amounts per account with the account names, one shape for both
+-- (tafrig_bodje_10: approved mab_boje_m, proposed mab_boje_p, amended mab_boje_motamem(_p)).
+-- The company database is one organisation: Id is 0 and the level flags 1.
+CREATE VIEW [dbo].[boje_jam] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
+       s.code_h_t2, s.name_t2, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.mab_boje_p, b.mab_boje_m, b.mab_boje_motamem, b.mab_boje_motamem_p,
+       0 AS Id, 1 AS sabtos, 1 AS sabtsh, 1 AS sabtba, 1 AS sabtda, 1 AS sabtdy
+FROM dbo.budje_pishnahadi_daramad AS b
+     LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+        AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+UNION ALL
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
+       s.code_h_t2, s.name_t2, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.mab_pishnadi, b.mab_mosavab, b.mab_motamem, b.mab_motamem_p,
+       0, 1, 1, 1, 1, 1
+FROM dbo.budje_pishnahadi_hazinejari AS b
+     LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+        AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+GO
+
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 
@@ -6178,15 +6163,15 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
 CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_groh] FROM dbo.[code_hasabvabaste] AS x WHERE x.[code_groh] = b.[code_groh] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -6225,7 +6210,7 @@ SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [Expr2],
        CAST(NULL AS nvarchar(50)) AS [fax],
        CAST(NULL AS nvarchar(200)) AS [name],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
+       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
        CAST(NULL AS nvarchar(50)) AS [tel]
 FROM dbo.[moshakhasat_bank] AS b
 GO
@@ -6271,7 +6256,7 @@ SELECT b.*,
        CAST(NULL AS int) AS [code_t],
        CAST(NULL AS nvarchar(50)) AS [family_p],
        CAST(NULL AS nvarchar(200)) AS [name_h],
-       (SELECT TOP (1) x.[name_p] FROM dbo.[d_vorod_show] AS x WHERE x.[code_p] = b.[code_p]) AS [name_p]
+       (SELECT TOP (1) x.[name_p] FROM dbo.[p_etlate_persnel] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_p]
 FROM dbo.[p_As_Pardakht_alalhasab] AS b
 GO
 
@@ -6319,6 +6304,11 @@ SELECT b.*,
        CAST(NULL AS int) AS [salmali],
        CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
 FROM dbo.[p_bank] AS b
+GO
+
+CREATE VIEW [dbo].[p_ep_adres_show] AS
+SELECT b.*
+FROM dbo.[p_ep_adres] AS b
 GO
 
 CREATE VIEW [dbo].[p_ep_bank_show] AS
@@ -6563,7 +6553,7 @@ CREATE VIEW [dbo].[shobe_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [code_ba],
        CAST(NULL AS nvarchar(200)) AS [name],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_b] = b.[code_b] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
+       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
        CAST(NULL AS nvarchar(100)) AS [name_k]
 FROM dbo.[shobe] AS b
 GO
