@@ -1,0 +1,102 @@
+// Stands in for the SQL Server service (and the SQL Browser service for named instances): listens
+// for TDS on 127.0.0.1:1433, answers SQL Browser requests on UDP 1434, and at start creates each
+// database that has a script in the repository's db/ folder and does not exist yet.
+using System.Net;
+using System.Net.Sockets;
+using System.Text;
+using System.Text.RegularExpressions;
+
+namespace SqlStandIn;
+
+public static class Program
+{
+    public static int Main(string[] args)
+    {
+        string data = Environment.GetEnvironmentVariable("SQLSTANDIN_DATA") ?? "data";
+        string scripts = null; int port = 1433;
+        for (int i = 0; i < args.Length - 1; i++)
+        {
+            if (args[i] == "--data") data = args[++i];
+            else if (args[i] == "--scripts") scripts = args[++i];
+            else if (args[i] == "--port") port = int.Parse(args[++i]);
+        }
+        var srv = new Server(data);
+        if (scripts != null && Directory.Exists(scripts)) RunScripts(srv, scripts);
+
+        var addrs = new List<IPAddress> { IPAddress.Loopback };
+        try
+        {
+            foreach (var a in Dns.GetHostAddresses(Dns.GetHostName()))
+                if (a.AddressFamily == AddressFamily.InterNetwork && !IPAddress.IsLoopback(a) && !addrs.Contains(a)) addrs.Add(a);
+        }
+        catch { }
+        foreach (var a in addrs)
+        {
+            var l = new TcpListener(a, port);
+            l.Start();
+            new Thread(() => Accept(srv, l)) { IsBackground = true }.Start();
+            try { new Thread(() => Browser(new UdpClient(new IPEndPoint(a, 1434)), port)) { IsBackground = true }.Start(); }
+            catch (Exception ex) { Console.Error.WriteLine("SQL Browser (UDP 1434) not started: " + ex.Message); }
+        }
+        Console.Error.WriteLine($"SQL Server stand-in listening on {string.Join(", ", addrs)}:{port}, data in {srv.DataDir}");
+        var stop = new ManualResetEventSlim();
+        AppDomain.CurrentDomain.ProcessExit += (_, _) => stop.Set();
+        Console.CancelKeyPress += (_, e) => { e.Cancel = true; stop.Set(); };
+        stop.Wait();
+        return 0;
+    }
+
+    static void Accept(Server srv, TcpListener l)
+    {
+        while (true)
+        {
+            var c = l.AcceptTcpClient();
+            new Thread(() => new Session(srv, c).Run()) { IsBackground = true }.Start();
+        }
+    }
+
+    /// <summary>SQL Server Resolution Protocol: tells a client which TCP port an instance listens on.</summary>
+    static void Browser(UdpClient u, int port)
+    {
+        while (true)
+        {
+            IPEndPoint from = null;
+            byte[] req;
+            try { req = u.Receive(ref from); } catch { continue; }
+            if (req.Length == 0 || req[0] is not (0x02 or 0x03 or 0x04)) continue;
+            string inst = "SQLEXPRESS";
+            if (req[0] == 0x04 && req.Length > 1) inst = Encoding.ASCII.GetString(req, 1, req.Length - 1).TrimEnd('\0').ToUpperInvariant();
+            var text = $"ServerName;{Environment.MachineName};InstanceName;{inst};IsClustered;No;Version;12.0.2000.8;tcp;{port};;";
+            var body = Encoding.ASCII.GetBytes(text);
+            var resp = new byte[3 + body.Length];
+            resp[0] = 0x05; resp[1] = (byte)body.Length; resp[2] = (byte)(body.Length >> 8);
+            body.CopyTo(resp, 3);
+            try { u.Send(resp, resp.Length, from); } catch { }
+        }
+    }
+
+    static readonly Regex Go = new(@"^\s*GO\s*(--.*)?$", RegexOptions.IgnoreCase | RegexOptions.Multiline);
+
+    /// <summary>Creates each database db/NAME.sql describes, when it does not exist yet.</summary>
+    static void RunScripts(Server srv, string dir)
+    {
+        foreach (var file in Directory.GetFiles(dir, "*.sql").OrderBy(f => f, StringComparer.Ordinal))
+        {
+            var name = Path.GetFileNameWithoutExtension(file);
+            if (srv.CanonicalName(name) != null) continue;
+            using var eng = new Engine(srv, 1) { W = new TokenWriter() };
+            eng.Open("master");
+            eng.CreateDatabaseFile(name);
+            eng.Open(name);
+            int ok = 0, failed = 0;
+            foreach (var batch in Go.Split(File.ReadAllText(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)))
+            {
+                try { eng.RunBatch(batch); ok++; }
+                catch (SqlError e) { failed++; Console.Error.WriteLine($"{Path.GetFileName(file)}: error {e.Number}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
+                catch (Exception e) { failed++; Console.Error.WriteLine($"{Path.GetFileName(file)}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
+                eng.W.Buf.SetLength(0);
+            }
+            Console.Error.WriteLine($"database {name} created from {Path.GetFileName(file)}: {ok} batches ran, {failed} failed");
+        }
+    }
+}
