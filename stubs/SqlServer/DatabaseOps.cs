@@ -170,7 +170,7 @@ public sealed partial class Engine
         var o = ResolveObject(ib.To);
         if (o.Kind != ObjKind.Table) throw new SqlError(208, 16, $"Invalid object name '{ObjText(ib.To)}'.");
         var cols = ib.ColumnDefinitions.Select(c => c.Column.ColumnIdentifier.Value).ToList();
-        bool keep = ib.Options.Any(x => x.OptionKind == BulkInsertOptionKind.KeepIdentity);
+        bool keep = true; // SqlBulkCopy itself leaves the identity column out unless KeepIdentity is set
         PendingBulk = (o.Table, cols, keep);
         Done(0, 0, false);
     }

@@ -95,7 +95,7 @@ public sealed class SqlType
     }
 
     /// <summary>SQLite declared type for a column of this type (keeps the T-SQL text as the catalog).</summary>
-    public string SqliteDecl => ToString();
+    public string SqliteDecl => Length < 0 && (IsString || IsBinary) && Name is not ("text" or "ntext" or "image") ? $"{Name}(-1)" : ToString();
 
     // ---------- value conversion ----------
     public static readonly CultureInfo Inv = CultureInfo.InvariantCulture;

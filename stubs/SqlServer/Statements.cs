@@ -324,7 +324,7 @@ public sealed partial class Engine
         Bump();
         int n = NonQuery($"INSERT INTO {schema}.{Q(o.Name)} SELECT * FROM ({sql})");
         RowCount = n;
-        Done(0xC1, n);
+        Done(0xC3, n);
     }
 
     // ------------------------------------------------------------ INSERT / UPDATE / DELETE
@@ -885,7 +885,7 @@ public sealed partial class Engine
     {
         if (++depth > 32) throw new SqlError(217, 16, "Maximum stored procedure, function, trigger, or view nesting level exceeded (limit 32).");
         var p = FirstStatement<ProcedureStatementBody>(ParseDef(obj.Definition)) ?? throw new SqlError(2812, 16, $"Could not find stored procedure '{obj.Name}'.");
-        var savedVars = Vars; var savedText = curText; var savedDb = ctxDb;
+        var savedVars = Vars; var savedText = curText; var savedDb = ctxDb; var savedNoCount = NoCount;
         var frame = new Dictionary<string, Var>(StringComparer.OrdinalIgnoreCase);
         try
         {
@@ -919,7 +919,7 @@ public sealed partial class Engine
             }
             return ret;
         }
-        finally { Vars = savedVars; curText = savedText; ctxDb = savedDb; depth--; }
+        finally { Vars = savedVars; curText = savedText; ctxDb = savedDb; NoCount = savedNoCount; depth--; }
     }
 
     string ArgText(List<Arg> args, int i, string name = null)
