@@ -100,6 +100,16 @@ public sealed partial class Engine : IDisposable
         return Q(alias);
     }
 
+    void AttachAll()
+    {
+        CheckVersion();
+        foreach (var db in Srv.Registry().Keys)
+        {
+            if (db.Equals(Db, StringComparison.OrdinalIgnoreCase) || attached.Contains(db.ToLowerInvariant())) continue;
+            try { SchemaFor(db); } catch (SqliteException) { break; } /* attach limit reached */ catch (SqlError) { }
+        }
+    }
+
     string DbOfSchema(string schema) => schema == "main" ? Db : schema == "temp" ? "tempdb" : Srv.CanonicalName(schema.Trim('"')) ?? schema.Trim('"');
 
     TableInfo CachedTable(string schema, string name)

@@ -35,7 +35,7 @@ public static class Program
             var l = new TcpListener(a, port);
             l.Start();
             new Thread(() => Accept(srv, l)) { IsBackground = true }.Start();
-            try { new Thread(() => Browser(new UdpClient(new IPEndPoint(a, 1434)), port)) { IsBackground = true }.Start(); }
+            try { var u = new UdpClient(new IPEndPoint(a, 1434)); new Thread(() => Browser(u, port)) { IsBackground = true }.Start(); }
             catch (Exception ex) { Console.Error.WriteLine("SQL Browser (UDP 1434) not started: " + ex.Message); }
         }
         Console.Error.WriteLine($"SQL Server stand-in listening on {string.Join(", ", addrs)}:{port}, data in {srv.DataDir}");

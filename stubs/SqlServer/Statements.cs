@@ -781,8 +781,10 @@ public sealed partial class Engine
     // ------------------------------------------------------------ transactions
     public void BeginTran()
     {
-        if (TranCount++ > 0) return;
-        Server.Exec(Conn, "BEGIN IMMEDIATE");
+        if (TranCount > 0) { TranCount++; return; }
+        AttachAll(); // SQLite cannot ATTACH inside a transaction: open the other databases first
+        TranCount = 1;
+        Server.Exec(Conn, "BEGIN");
         TranId = Interlocked.Increment(ref tranSeq);
         W.EnvChangeBytes(8, BitConverter.GetBytes(TranId), Array.Empty<byte>());
     }

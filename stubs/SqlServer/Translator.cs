@@ -211,6 +211,7 @@ public sealed partial class Engine
                 {
                     var l = TFrom(qj.FirstTableReference, scope);
                     var r = TFrom(qj.SecondTableReference, scope);
+                    if (qj.SecondTableReference is JoinTableReference) r = "(" + r + ")"; // A JOIN B JOIN C ON .. ON ..
                     var kind = qj.QualifiedJoinType switch
                     {
                         QualifiedJoinType.LeftOuter => "LEFT JOIN", QualifiedJoinType.RightOuter => "RIGHT JOIN",
@@ -373,8 +374,8 @@ public sealed partial class Engine
             if (v.Equals("false", StringComparison.OrdinalIgnoreCase)) return "0";
             if (v == "") return "0";
             if (decimal.TryParse(v, NumberStyles.Float, Inv, out var d)) return d == Math.Truncate(d) && Math.Abs(d) < 9e15m ? ((long)d).ToString(Inv) : ((double)d).ToString("R", Inv);
-            if (target.Name == "bit") throw new SqlError(245, 16, $"Conversion failed when converting the varchar value '{lit.Value}' to data type bit.");
-            throw new SqlError(245, 16, $"Conversion failed when converting the varchar value '{lit.Value}' to data type {target.Name}.");
+            // SQL Server fails only when the comparison runs, not when the statement compiles
+            return $"__raise({Lit($"Conversion failed when converting the varchar value '{lit.Value}' to data type {(target.IsUnknown ? "int" : target.Name)}.")})";
         }
         if (target.Name == "bit") return $"__tobit({sql})";
         return $"__num({sql})";
