@@ -296,7 +296,21 @@ public sealed partial class Engine : IDisposable
         return list;
     }
 
+    readonly Dictionary<string, (int ver, string sql, List<Column> cols)> catalogCache = new(StringComparer.OrdinalIgnoreCase);
+
     string CatalogView(ObjRef obj, out List<Column> cols)
+    {
+        CheckVersion();
+        var key = obj.Db + "|" + obj.Name;
+        if (catalogCache.TryGetValue(key, out var hit) && hit.ver == Srv.SchemaVersion && obj.Name is not ("databases" or "sysdatabases" or "master_files" or "sysaltfiles"))
+        { cols = hit.cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList(); return hit.sql; }
+        int ver = Srv.SchemaVersion;
+        var sql = BuildCatalogView(obj, out cols);
+        catalogCache[key] = (ver, sql, cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList());
+        return sql;
+    }
+
+    string BuildCatalogView(ObjRef obj, out List<Column> cols)
     {
         string db = obj.Db;
         var nv = new SqlType("nvarchar", 128); var i32 = SqlType.Int;

@@ -476,8 +476,8 @@ public sealed partial class Engine
         // UPDATE ... FROM: each row of the target is matched through its rowid in the FROM query
         var (fromSql, fscope, talias) = FromForDml(spec.FromClause, spec.WhereClause, t, alias);
         foreach (var sc in spec.SetClauses)
-            sets.Add(SetClause(sc, t, fscope, $"FROM {fromSql} AND {Q(talias)}.rowid = {target}.rowid LIMIT 1"));
-        int m = NonQuery($"UPDATE {target} SET {string.Join(", ", sets)} WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
+            sets.Add(SetClause(sc, t, fscope, $"FROM {fromSql} AND {Q(talias)}.rowid = \"__upd\".rowid LIMIT 1"));
+        int m = NonQuery($"UPDATE {target} AS \"__upd\" SET {string.Join(", ", sets)} WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
         RowCount = m; Done(0xC5, m);
     }
 
@@ -486,7 +486,7 @@ public sealed partial class Engine
         var scope = new Scope();
         var f = string.Join(", ", from.TableReferences.Select(x => TFrom(x, scope)));
         var src = scope.Srcs.FirstOrDefault(s => s.Alias.Equals(alias, StringComparison.OrdinalIgnoreCase))
-                  ?? scope.Srcs.FirstOrDefault(s => (s.TableName ?? "").Equals(t.Name, StringComparison.OrdinalIgnoreCase));
+                  ?? scope.Srcs.FirstOrDefault(s => (s.BaseName ?? "").Equals(t.Name, StringComparison.OrdinalIgnoreCase));
         if (src == null) { f = $"{t.Schema}.{Q(t.Name)} AS {Q(alias)}, " + f; scope.Srcs.Add(new Src { Alias = alias, TableName = t.Name, Cols = t.Columns }); src = scope.Srcs.Last(); }
         var w = wh?.SearchCondition != null ? TBool(wh.SearchCondition, scope) : "1";
         return ($"{f} WHERE {w}", scope, src.Alias);

@@ -8,7 +8,7 @@ using Microsoft.SqlServer.TransactSql.ScriptDom;
 
 namespace SqlStandIn;
 
-public sealed class Src { public string Alias; public string TableName; public List<Column> Cols; }
+public sealed class Src { public string Alias; public string TableName; public string BaseName; public List<Column> Cols; }
 public sealed class Scope
 {
     public List<Src> Srcs = new(); public Scope Parent;
@@ -188,18 +188,18 @@ public sealed partial class Engine
                     switch (obj.Kind)
                     {
                         case ObjKind.Table:
-                            scope.Srcs.Add(new Src { Alias = alias, TableName = obj.Table.Name, Cols = obj.Table.Columns });
+                            scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? obj.Table.Name : null, BaseName = obj.Table.Name, Cols = obj.Table.Columns });
                             return $"{obj.Schema}.{Q(obj.Table.Name)} AS {Q(alias)}";
                         case ObjKind.View:
                             {
                                 var sql = ExpandView(obj, out var cols);
-                                scope.Srcs.Add(new Src { Alias = alias, TableName = obj.Name, Cols = cols });
+                                scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? obj.Name : null, BaseName = obj.Name, Cols = cols });
                                 return $"({sql}) AS {Q(alias)}";
                             }
                         case ObjKind.Catalog:
                             {
                                 var sql = CatalogView(obj, out var cols);
-                                scope.Srcs.Add(new Src { Alias = alias, TableName = obj.Name, Cols = cols });
+                                scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? obj.Name : null, BaseName = obj.Name, Cols = cols });
                                 return $"({sql}) AS {Q(alias)}";
                             }
                         case ObjKind.Function:
@@ -248,7 +248,7 @@ public sealed partial class Engine
                     if (obj.Kind != ObjKind.Function) throw new SqlError(208, 16, $"Invalid object name '{ObjText(ft.SchemaObject)}'.");
                     var sql = ExpandFunction(obj, ft.Parameters, scope, out var cols);
                     var alias = ft.Alias?.Value ?? obj.Name;
-                    scope.Srcs.Add(new Src { Alias = alias, TableName = obj.Name, Cols = cols });
+                    scope.Srcs.Add(new Src { Alias = alias, TableName = ft.Alias == null ? obj.Name : null, BaseName = obj.Name, Cols = cols });
                     return $"({sql}) AS {Q(alias)}";
                 }
             case VariableTableReference vt:
