@@ -436,7 +436,9 @@ public sealed partial class Engine : IDisposable
         return Rows(cols, rows);
     }
 
-    public static string DefaultName(string table, string col) => $"DF_{table}_{col}";
+    /// <summary>The name SQL Server gives an unnamed default constraint: DF__table__colum__hash.</summary>
+    public static string DefaultName(string table, string col)
+        => $"DF__{(table.Length > 9 ? table.Substring(0, 9) : table)}__{(col.Length > 5 ? col.Substring(0, 5) : col)}__{Catalog.ObjectIdStable(table, col):X8}";
     static long DbId(string name) => name.Equals("master", StringComparison.OrdinalIgnoreCase) ? 1 : Catalog.ObjectIdStable("db", name) % 30000 + 5;
 
     static int TypeId(SqlType t) => t.Name switch

@@ -830,6 +830,11 @@ public sealed partial class Engine
             case "object_name":
                 t = new SqlType("nvarchar", 128);
                 return $"(SELECT name FROM ({CatalogRows("objects", out _)}) WHERE object_id = {FArg(fc, 0, s, out _)})";
+            case "col_name":
+                {
+                    t = new SqlType("nvarchar", 128);
+                    return $"(SELECT name FROM ({CatalogRows("columns", out _)}) WHERE object_id = {FArg(fc, 0, s, out _)} AND column_id = {FArg(fc, 1, s, out _)})";
+                }
             case "col_length":
                 {
                     t = new SqlType("smallint");
