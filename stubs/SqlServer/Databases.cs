@@ -24,21 +24,26 @@ public sealed class Server
 
     string RegistryPath => Path.Combine(DataDir, "databases.tsv");
 
+    Dictionary<string, string> registry;
     public Dictionary<string, string> Registry()
     {
         lock (gate)
         {
-            var d = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
-            if (File.Exists(RegistryPath))
-                foreach (var line in File.ReadAllLines(RegistryPath))
-                {
-                    var p = line.Split('\t'); if (p.Length == 2) d[p[0]] = p[1];
-                }
-            return d;
+            if (registry == null)
+            {
+                registry = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+                if (File.Exists(RegistryPath))
+                    foreach (var line in File.ReadAllLines(RegistryPath))
+                    {
+                        var p = line.Split('\t'); if (p.Length == 2) registry[p[0]] = p[1];
+                    }
+            }
+            return new Dictionary<string, string>(registry, StringComparer.OrdinalIgnoreCase);
         }
     }
     void Save(Dictionary<string, string> d)
     {
+        registry = new Dictionary<string, string>(d, StringComparer.OrdinalIgnoreCase);
         File.WriteAllLines(RegistryPath, d.OrderBy(k => k.Key == "master" ? 0 : 1).ThenBy(k => k.Key).Select(k => k.Key + "\t" + k.Value));
     }
     public string FileOf(string db) { var r = Registry(); return r.TryGetValue(db ?? "", out var p) ? p : null; }

@@ -62,6 +62,7 @@ public sealed partial class Engine
             var tc = msg.Substring(msg.LastIndexOf(':') + 1).Trim().Split('.');
             return new SqlError(515, 16, $"Cannot insert the value NULL into column '{tc.Last()}', table '{Db}.dbo.{tc.First()}'; column does not allow nulls. INSERT fails.");
         }
+        if (msg.Contains("Divide by zero")) return new SqlError(8134, 16, "Divide by zero error encountered.");
         if (msg.Contains("Conversion failed")) return new SqlError(msg.Contains("date") ? 241 : 245, 16, msg);
         if (msg.Contains("Error converting")) return new SqlError(8114, 16, msg);
         if (msg.Contains("database is locked") || msg.Contains("busy")) return new SqlError(1222, 16, "Lock request time out period exceeded.");

@@ -626,8 +626,11 @@ public sealed partial class Engine
             case BinaryExpressionType.Subtract: return $"{a} - {b}";
             case BinaryExpressionType.Multiply: return $"{a} * {b}";
             case BinaryExpressionType.Divide:
-                if (t.IsInteger) return $"{a} / {b}";
-                return $"CAST({a} AS REAL) / {b}";
+                {
+                    bool constNonZero = Unparen(be.SecondExpression) is IntegerLiteral or NumericLiteral or RealLiteral && double.TryParse(b, NumberStyles.Float, Inv, out var dv) && dv != 0;
+                    if (t.IsInteger) return constNonZero ? $"{a} / {b}" : $"__idiv({a}, {b})";
+                    return constNonZero ? $"CAST({a} AS REAL) / {b}" : $"__fdiv({a}, {b})";
+                }
             case BinaryExpressionType.Modulo: return $"{a} % {b}";
             case BinaryExpressionType.BitwiseAnd: return $"{a} & {b}";
             case BinaryExpressionType.BitwiseOr: return $"{a} | {b}";
