@@ -159,6 +159,7 @@ public sealed partial class Engine
         UsedVars.Clear();
         LastAssignments = null;
         if (Srv.Verbose) Console.Error.WriteLine($"[{Spid}] {st.GetType().Name}: {Frag(st).Replace('\n', ' ')}");
+        if (FmtOnly && st is InsertStatement or UpdateStatement or DeleteStatement or CreateTableStatement or DropTableStatement or AlterTableStatement) { Done(0xC1, 0, false); return; }
         switch (st)
         {
             case SelectStatement ss: Select(ss); return;

@@ -13,6 +13,9 @@ if [ ! -f "$dll" ] || [ -n "$newest_src" ]; then
   dotnet build -c Release -nologo -v:q -clp:ErrorsOnly "$here/SqlServer.csproj" >&2
 fi
 mkdir -p "$data"
+# For "integrated security=true": Mono's SqlClient needs gss-ntlmssp and NTLM_USER_FILE naming a
+# file with one line DOMAIN:user:password (any values; the stand-in accepts any login).
+[ -f "$data/ntlm_user" ] || echo "WORKGROUP:fensaro:fensaro" >"$data/ntlm_user"
 nohup dotnet "$dll" --data "$data" --scripts "$root/db" >"$data/server.log" 2>&1 &
 echo $! >"$data/server.pid"
 for _ in $(seq 1 600); do
