@@ -257,6 +257,8 @@ public sealed class SqlType
         if (IsString)
         {
             var s = ToText(v);
+            if (Length > 0 && s.Length > Length) s = s.Substring(0, Length);
+            if (Length > 0 && Name is "char" or "nchar" && s.Length < Length) s = s.PadRight(Length);
             return s;
         }
         return v;

@@ -62,6 +62,7 @@ public sealed partial class Engine
             var tc = msg.Substring(msg.LastIndexOf(':') + 1).Trim().Split('.');
             return new SqlError(515, 16, $"Cannot insert the value NULL into column '{tc.Last()}', table '{Db}.dbo.{tc.First()}'; column does not allow nulls. INSERT fails.");
         }
+        if (msg.Contains("would be truncated")) return new SqlError(8152, 16, "String or binary data would be truncated.\r\nThe statement has been terminated.");
         if (msg.Contains("Divide by zero")) return new SqlError(8134, 16, "Divide by zero error encountered.");
         if (msg.Contains("Conversion failed")) return new SqlError(msg.Contains("date") ? 241 : 245, 16, msg);
         if (msg.Contains("Error converting")) return new SqlError(8114, 16, msg);
@@ -372,6 +373,14 @@ public sealed partial class Engine
         return sql;
     }
 
+    /// <summary>A value stored into a column: converted to its type; strings padded (char) or checked for length.</summary>
+    string ColumnValue(ScalarExpression node, string sql, SqlType from, SqlType to)
+    {
+        var x = CoerceTo(node, sql, from, to);
+        if (to.IsString && to.Length > 0 && !(from.IsUnknown && x == "NULL")) x = $"__fit({x}, {to.Length}, {(to.Name is "char" or "nchar" ? 1 : 0)})";
+        return x;
+    }
+
     void Insert(InsertSpecification spec)
     {
         var t = TargetTable(spec.Target, out _);
@@ -403,7 +412,7 @@ public sealed partial class Engine
                         var ve = rv.ColumnValues[i];
                         if (ve is DefaultLiteral) { vals.Add(cols[i].Default ?? "NULL"); continue; }
                         var x = TExpr(ve, new Scope(), out var tx);
-                        vals.Add(CoerceTo(ve, x, tx, cols[i].Type));
+                        vals.Add(ColumnValue(ve, x, tx, cols[i].Type));
                     }
                     rows.Add("(" + string.Join(", ", vals) + ")");
                 }
@@ -417,7 +426,7 @@ public sealed partial class Engine
                     for (int i = 0; i < cols.Count; i++)
                     {
                         var refSql = $"__s.{Q(ColAlias(scols[i], i))}";
-                        var c = CoerceTo(null, refSql, scols[i].Type, cols[i].Type);
+                        var c = ColumnValue(null, refSql, scols[i].Type, cols[i].Type);
                         if (c != refSql) need = true;
                         conv.Add(c);
                     }
@@ -506,7 +515,7 @@ public sealed partial class Engine
             var op = a.AssignmentKind switch { AssignmentKind.AddEquals => "+", AssignmentKind.SubtractEquals => "-", AssignmentKind.MultiplyEquals => "*", _ => "/" };
             x = col.Type.IsString && op == "+" ? $"{Q(col.Name)} || {x}" : $"{Q(col.Name)} {op} {x}";
         }
-        x = CoerceTo(a.NewValue, x, tx, col.Type);
+        x = ColumnValue(a.NewValue, x, tx, col.Type);
         if (correlated != null) x = $"(SELECT {x} {correlated})";
         return $"{Q(col.Name)} = {x}";
     }
