@@ -331,6 +331,23 @@ public sealed partial class Engine
     }
 
     // ------------------------------------------------------------ INSERT / UPDATE / DELETE
+    static NamedTableReference FindAlias(TableReference tr, string alias) => tr switch
+    {
+        NamedTableReference n when n.Alias != null && n.Alias.Value.Equals(alias, StringComparison.OrdinalIgnoreCase) => n,
+        JoinTableReference j => FindAlias(j.FirstTableReference, alias) ?? FindAlias(j.SecondTableReference, alias),
+        JoinParenthesisTableReference jp => FindAlias(jp.Join, alias),
+        _ => null
+    };
+
+    /// <summary>UPDATE a ... FROM t a: the target names an alias of the FROM clause.</summary>
+    TableReference DmlTarget(TableReference target, FromClause from)
+    {
+        if (from != null && target is NamedTableReference nt && nt.SchemaObject.Identifiers.Count == 1)
+            foreach (var tr in from.TableReferences)
+                if (FindAlias(tr, nt.SchemaObject.BaseIdentifier.Value) is { } hit) return hit;
+        return target;
+    }
+
     TableInfo TargetTable(TableReference tr, out string alias)
     {
         if (tr is not NamedTableReference nt) throw new SqlError(40000, 16, "The stand-in supports only tables as DML targets.");
@@ -468,7 +485,7 @@ public sealed partial class Engine
 
     void Update(UpdateSpecification spec)
     {
-        var t = TargetTable(spec.Target, out var alias);
+        var t = TargetTable(DmlTarget(spec.Target, spec.FromClause), out var alias);
         var target = $"{t.Schema}.{Q(t.Name)}";
         var sets = new List<string>();
         string where;
@@ -522,7 +539,7 @@ public sealed partial class Engine
 
     void Delete(DeleteSpecification spec)
     {
-        var t = TargetTable(spec.Target, out var alias);
+        var t = TargetTable(DmlTarget(spec.Target, spec.FromClause), out var alias);
         var target = $"{t.Schema}.{Q(t.Name)}";
         int n;
         if (spec.FromClause == null)
