@@ -33,11 +33,11 @@ Partial Public Class Form_sanad_h
 
     Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents TextBoxX1 As ChekadTextbox.TextboxX_chekadAll
+    Friend WithEvents TextBoxX1 As FensaroTextbox.TextboxX_fensaroAll
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents TextBoxX2 As ChekadTextbox.TextboxX_chekadAll
+    Friend WithEvents TextBoxX2 As FensaroTextbox.TextboxX_fensaroAll
     Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
     Friend WithEvents t_d_s As System.Windows.Forms.TextBox
     Friend WithEvents t_d_t As System.Windows.Forms.TextBox

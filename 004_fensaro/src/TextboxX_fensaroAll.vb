@@ -339,6 +339,7 @@ Public Enum TypeAll
     TextBox_adad
     No
     Letter
+    Defult
 End Enum
 
 Public Enum NoeEjbariAll
@@ -402,4 +403,6 @@ Public Enum NoeEjbariAll
     Bed_Bes
     هردو
     Automatic
+    Hamegi
+    Empty
 End Enum
