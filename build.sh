@@ -10,9 +10,13 @@ ROOT=$(pwd)
 # declarations allow: repeated until every part is built or a round makes no progress.
 PASS1="004_fensaro/src/fensaro.vbproj
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
-009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj"
+009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
+001_Fensaro/src/Fensaro.vbproj
+003_SelbeTo/src/SelbeTo.vbproj"
 # Pass 2: full builds, against the others' reference assemblies, into bin/.
-PASS2="$PASS1"
+PASS2="004_fensaro/src/fensaro.vbproj
+008_NomayeshRalrator/src/NomayeshRalrator.vbproj
+009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj"
 
 B="dotnet build -nologo -v:q -clp:ErrorsOnly -p:WarningLevel=0"
 fail=0
