@@ -195,7 +195,7 @@ Partial Public Class Frm_EP_Company1
 
             sabt_listbox.ExecuteNonQuery()
 
-            set_data.id_shercat = 0
+            modPublic.id_shercat = 0
             Frm_main.ToolStripStatusLabel19.Text = ""
             'sabt jadval address
             asc = objDbfunctions.FunQry_Sys("select ostan from Address_shercat  where id_shercat= '" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)

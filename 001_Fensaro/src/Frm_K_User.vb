@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports System.Data
 Imports System.IO
 Imports DevComponents.DotNetBar
-Imports System.IO.File
 
 
 Public Class Frm_K_User

@@ -222,7 +222,7 @@ Partial Public Class Frm_main
             End If
             If mali_shardari_in_internet Then
             End If
-            If Not payrol Then
+            If Not set_narmafzar.payrol Then
                 Exit Sub
             End If
             If id_shercat = 0 Then
@@ -290,7 +290,7 @@ Partial Public Class Frm_main
             Miritor.set_data.DatePoshtibani = DatePoshtibani
             Miritor.set_narmafzar.dabirkhane = dabirkhane
             Miritor.set_narmafzar.NoeMali = NoeMali
-            Miritor.set_narmafzar.payrol = payrol
+            Miritor.set_narmafzar.payrol = set_narmafzar.payrol
             Miritor.set_data.set_data_mali_shardari()
             ' The main window is hidden while the module runs. With NoeMali 3, Lode is called
             ' instead of showing the payroll form.
@@ -330,7 +330,7 @@ Partial Public Class Frm_main
         ' Any NoeMali other than 0 counts as financial here. ButtonX10 overrides this so that only
         ' NoeMali 3 gives False.
         fensaro_secretariat.set_narmafzar.mali_shardari = If(NoeMali = 0, False, True)
-        fensaro_secretariat.set_narmafzar.payrol = payrol
+        fensaro_secretariat.set_narmafzar.payrol = set_narmafzar.payrol
         fensaro_secretariat.set_data.takkarbar = takkarbar
         ' This comparison overrides the True set above, so in_internet depends only on sting1.
         If Frm_vorod.sting1 = "server.example" Then
