@@ -24,7 +24,7 @@ Public Module modPublic
     Public con_Anbar As New SqlConnection
     ''' <summary>The server's date and time at start.</summary>
     Public dRemoteDate As Date
-    ''' <summary>1 full backup, otherwise differential.</summary>
+    ''' <summary>The closing backup kind, from shercat.BakupNoe.</summary>
     Public NoeBakup As Integer
     Public GogareshJameMostagel As Boolean
     ''' <summary>The customer id read at start (shercat.TIdk decrypted).</summary>
