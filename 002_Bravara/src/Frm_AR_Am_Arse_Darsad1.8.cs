@@ -1,11 +1,10 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar.Controls;
 using FarsiMessageBox;
 using Fensaro;
-using Calriro;
 using Miritor;
 using Microsoft.VisualBasic.CompilerServices;
 namespace Bravara

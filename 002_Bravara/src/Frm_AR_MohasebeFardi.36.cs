@@ -3,10 +3,8 @@ using System.Windows.Forms;
 using Fensaro;
 using Miritor;
 using Bravara;
-using FensaroTextbox;
+using fensaro;
 using Janus.Windows.GridEX;
-using Fensaro_MahasebeBardaripardakht;
-using fensaro_AllForm;
 using calriro;
 
 
