@@ -72,7 +72,7 @@ Partial Public Class A_Frm_sal_mali
                         bkup = "Backup Database " & DatabaseName & " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     Else
 
-                        bkup = "Backup Database " & DatabaseName & " to Disk='" & buffer & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
+                        bkup = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     End If
                 Else
                     If con.DataSource.Substring(0, con.DataSource.IndexOf("\")) <> My.Computer.Name Then
@@ -80,7 +80,7 @@ Partial Public Class A_Frm_sal_mali
                         bkup = "Backup Database " & DatabaseName & " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     Else
 
-                        bkup = "Backup Database " & DatabaseName & " to Disk='" & buffer & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
+                        bkup = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     End If
 
                 End If

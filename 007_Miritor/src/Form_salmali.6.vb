@@ -39,7 +39,7 @@ Partial Public Class Form_salmali
         ' 8.0' reads the .xls format. HDR=YES takes the first row as column names, which is what
         ' lets the code read cells by name, such as "code_g". IMEX=1 makes columns with mixed
         ' content come back as text, which is why every numeric code below goes through Val.
-        Dim coonection As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & buffer & "\" & sal & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim coonection As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & set_data.buffer & "\" & sal & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
 
         Dim DTT As New DataTable
         Dim DT As New OleDbDataAdapter("Select * From [goroh_hasab$]", coonection)
@@ -921,7 +921,7 @@ Partial Public Class Form_salmali
             ' swallowed, and nothing further changes.
             Try
                 If set_narmafzar.NoeMali = 1 Then
-                    Dim coonection1 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & buffer & "\Sha" & Mid(TextBoxX3.Text, 1, 4) & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+                    Dim coonection1 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & set_data.buffer & "\Sha" & Mid(TextBoxX3.Text, 1, 4) & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
                     Dim DTTT11 As New DataTable
                     Dim adSha As New OleDbDataAdapter("Select * From [TV$]", coonection1)
                     adSha.Fill(DTTT11)

@@ -27,7 +27,7 @@ Public Class Form_zamayemDeh
                 ' name_file, "." then format. Indices 3, 0 and 2 follow the column order of the
                 ' select in ButtonX6_Click. A row whose copy cannot be read is skipped and its
                 ' stored bytes stay as they were.
-                writeData = System.IO.File.ReadAllBytes(buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString))
+                writeData = System.IO.File.ReadAllBytes(set_data.buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString))
             Catch ex As Exception
                 Continue For
             End Try
@@ -91,9 +91,9 @@ Public Class Form_zamayemDeh
             For a = 0 To dt.Rows.Count - 1
                 ' An existing temp copy is not overwritten, so edits the user has made to an
                 ' opened file survive until FormClosing writes them back.
-                If File.Exists(buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString)) = False Then
+                If File.Exists(set_data.buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString)) = False Then
                     Try
-                        System.IO.File.WriteAllBytes(buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString), dt.Rows(a).Item(1))
+                        System.IO.File.WriteAllBytes(set_data.buffer & "\temp\" & Trim(dt.Rows(a).Item(3).ToString) & " - " & Trim(dt.Rows(a).Item(0).ToString) & "." & Trim(dt.Rows(a).Item(2).ToString), dt.Rows(a).Item(1))
                     Catch ex As Exception
                     End Try
                 End If
@@ -102,7 +102,7 @@ Public Class Form_zamayemDeh
             Try
                 ' Grid cells 2, 0 and 1 are bound to id, name_file and format in dg_name_show, and
                 ' must build the same file name used for the extracted copies.
-                Process.Start((buffer & "\temp\" & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString)))
+                Process.Start((set_data.buffer & "\temp\" & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString)))
             Catch ex As Exception
             End Try
         Else
@@ -250,7 +250,7 @@ Public Class Form_zamayemDeh
         Try
             ' Removes a copy under the picture folder with the same naming. A missing file is
             ' ignored.
-            Kill(buffer & "\picture\" & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString))
+            Kill(set_data.buffer & "\picture\" & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString))
         Catch ex As Exception
         End Try
 

@@ -71,8 +71,8 @@ out:
         ' If the date conversion throws, the weekday label and date_r keep their previous values
         ' and nothing is reported.
         Try
-            ToolStripTextBox1.Text = s2 & " : " & MiladiToShamsi(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
-            date_r = (MiladiToShamsi(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+            ToolStripTextBox1.Text = s2 & " : " & MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
+            date_r = (MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
         Catch exp As Exception
 
 
@@ -91,7 +91,7 @@ out:
             SabtHogogBadonSanadMAhGAbl = False
         End If
 
-        Dim s As String = MiladiToShamsi(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
+        Dim s As String = MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
 
         ' Keeps the first four characters, which are the solar year when the converted date begins
         ' with it: "1402/05/17" becomes "1402". This local s hides the public field s that Timer1

@@ -210,7 +210,7 @@ Partial Public Class G_Frm_M_ListBime2
             Try
                 ' CreateDirectory does nothing when the folder exists, so it is called
                 ' unconditionally.
-                IO.Directory.CreateDirectory(buffer + "\Bime" & nameHesab)
+                IO.Directory.CreateDirectory(set_data.buffer + "\Bime" & nameHesab)
             Catch ex As Exception
 
             End Try
@@ -221,7 +221,7 @@ Partial Public Class G_Frm_M_ListBime2
                 nameHesab = "\" + Me.TextboxX_fensaroAll1.Text.Trim
             End If
             Try
-                IO.Directory.CreateDirectory(buffer + "\Bime" & nameHesab)
+                IO.Directory.CreateDirectory(set_data.buffer + "\Bime" & nameHesab)
             Catch ex As Exception
 
             End Try
@@ -231,7 +231,7 @@ Partial Public Class G_Frm_M_ListBime2
 
         ' Without NoeTaki, SelectedPath keeps this default. Cancel in the dialog ends the run.
         Dim _folderDiskez As New System.Windows.Forms.FolderBrowserDialog
-        _folderDiskez.SelectedPath = (buffer + "\Bime" & nameHesab)
+        _folderDiskez.SelectedPath = (set_data.buffer + "\Bime" & nameHesab)
         If NoeTaki = False Then
         Else
             If _folderDiskez.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
@@ -268,30 +268,30 @@ Partial Public Class G_Frm_M_ListBime2
         If Combobox_fensaro1.SelectedIndex = 1 Then
             Try
 
-                IO.Directory.CreateDirectory(buffer & "\Bime\CoodeTest")
+                IO.Directory.CreateDirectory(set_data.buffer & "\Bime\CoodeTest")
 
             Catch ex As Exception
 
             End Try
             Try
-                IO.File.Delete(buffer & "\Bime\CoodeTest\DSKKAR00.DBF")
+                IO.File.Delete(set_data.buffer & "\Bime\CoodeTest\DSKKAR00.DBF")
             Catch ex As Exception
 
             End Try
             Try
-                IO.File.Delete(buffer & "\Bime\CoodeTest\DSKWOR00.DBF")
+                IO.File.Delete(set_data.buffer & "\Bime\CoodeTest\DSKWOR00.DBF")
 
             Catch ex As Exception
 
             End Try
             Try
 
-                System.IO.File.Copy(buffer & "\Temporary\Bime\DSKKAR00.DBF", buffer & "\Bime\CoodeTest\DSKKAR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Temporary\Bime\DSKKAR00.DBF", set_data.buffer & "\Bime\CoodeTest\DSKKAR00.DBF")
             Catch ex As Exception
 
             End Try
             Try
-                System.IO.File.Copy(buffer & "\Temporary\Bime\DSKWOR00.DBF", buffer & "\Bime\CoodeTest\DSKWOR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Temporary\Bime\DSKWOR00.DBF", set_data.buffer & "\Bime\CoodeTest\DSKWOR00.DBF")
             Catch ex As Exception
 
             End Try
@@ -300,7 +300,7 @@ Partial Public Class G_Frm_M_ListBime2
 
             Try
 
-                System.IO.File.Copy(buffer & "\Temporary\Bime\DSKKAR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKKAR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Temporary\Bime\DSKKAR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKKAR00.DBF")
 
             Catch ex As Exception
 
@@ -308,7 +308,7 @@ Partial Public Class G_Frm_M_ListBime2
 
             Try
 
-                System.IO.File.Copy(buffer & "\Temporary\Bime\DSKWOR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKWOR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Temporary\Bime\DSKWOR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKWOR00.DBF")
 
             Catch ex As Exception
 
@@ -319,7 +319,7 @@ Partial Public Class G_Frm_M_ListBime2
         ' DSKKAR00" therefore writes DSKKAR00.DBF in that folder.
         Dim _CONN_Data As New OleDbConnection(" Provider=VFPOLEDB.1;Data Source=" & _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\;")
         If Combobox_fensaro1.SelectedIndex = 1 Then
-            _CONN_Data.ConnectionString = " Provider=VFPOLEDB.1;Data Source=" & buffer & "\Bime\CoodeTest\;"
+            _CONN_Data.ConnectionString = " Provider=VFPOLEDB.1;Data Source=" & set_data.buffer & "\Bime\CoodeTest\;"
         End If
 
         Try
@@ -898,7 +898,7 @@ Partial Public Class G_Frm_M_ListBime2
         If Combobox_fensaro1.SelectedIndex = 1 Then
             Try
 
-                System.IO.File.Copy(buffer & "\Bime\CoodeTest\DSKKAR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKKAR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Bime\CoodeTest\DSKKAR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKKAR00.DBF")
 
             Catch ex As Exception
 
@@ -906,7 +906,7 @@ Partial Public Class G_Frm_M_ListBime2
 
             Try
 
-                System.IO.File.Copy(buffer & "\Bime\CoodeTest\DSKWOR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKWOR00.DBF")
+                System.IO.File.Copy(set_data.buffer & "\Bime\CoodeTest\DSKWOR00.DBF", _folderDiskez.SelectedPath & "\" & t1.Text.Trim & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "\DSKWOR00.DBF")
 
             Catch ex As Exception
 

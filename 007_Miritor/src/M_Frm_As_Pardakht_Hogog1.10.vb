@@ -57,7 +57,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Dim wbkExl As Microsoft.Office.Interop.Excel.Workbook
 
             Dim Sheets As Object
-            wbkExl = AppExl.Workbooks.Open(buffer & "\PostBank.xlt") 'فایل اکسل خواندنی
+            wbkExl = AppExl.Workbooks.Open(set_data.buffer & "\PostBank.xlt") 'فایل اکسل خواندنی
 
             AppExl.UserControl = True
 

@@ -74,7 +74,7 @@ Partial Public Class Form_salmali
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         ' If the help page cannot be opened, the error is swallowed and no message is shown.
         Try
-            System.Diagnostics.Process.Start(buffer & "\help\help_Dehyari_files\Page413.htm")
+            System.Diagnostics.Process.Start(set_data.buffer & "\help\help_Dehyari_files\Page413.htm")
         Catch ex As Exception
 
         End Try
