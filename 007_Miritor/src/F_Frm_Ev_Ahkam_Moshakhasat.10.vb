@@ -79,16 +79,16 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
 
                     Dim d As DateTime
 
-                    d = DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text))
+                    d = DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text)))
                     Dim year, month As Integer
                     Dim day As Integer
                     year = d.Year
                     Dim dt1 As DateTime
 
-                    dt1 = DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text))
+                    dt1 = DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text)))
                     month = dt1.Month
                     Dim dt2 As DateTime
-                    dt2 = DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text))
+                    dt2 = DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text)))
                     day = dt2.Day
                     tarikh_v = Replace(MiladiToShamsi.tabdil(year, month, day), "'", "''")
                     objDbfunctions.FunQry("update p_Ev_Ahkam_Moshakhasat   set date_atabar='' where date_atabar='" & tarikh_v & "' and   code_p='" & Replace(Trim(t1.Text), "'", "''") & "' and   olaviat in (select max( olaviat) from   p_Ev_Ahkam_Moshakhasat_show   where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and  noe_hokm=N'حقوق' and  date_atabar='" & tarikh_v & "' )", ClsFunction.DataType.DataTable)

@@ -34,7 +34,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
             If Trim(dt.Rows(0).Item(1).ToString) = "پایان خدمت" Then
                 Dim tarikh_pay As String
                 tarikh_pay = ""
-                tarikh_pay = MiladiToShamsi.tabdil(DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text)).Year, DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text)).Month, DateAdd(DateInterval.Day, -1, shamsi_to_miliadi.tabdil(tt7.Text)).Day)
+                tarikh_pay = MiladiToShamsi.tabdil(DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text))).Year, DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text))).Month, DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text))).Day)
                 objDbfunctions.FunQry("update p_Ev_Ahkam_Moshakhasat   set date_atabar='' where date_atabar='" & tarikh_pay & "' and   code_p='" & Trim(t1.Text) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   olaviat in (select max( olaviat) from   p_Ev_Ahkam_Moshakhasat_show   where  code_p='" & Trim(t1.Text) & "' and  noe_hokm=N'حقوق' and  date_atabar='" & tarikh_pay & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   )", ClsFunction.DataType.DataTable)
             End If
         End If

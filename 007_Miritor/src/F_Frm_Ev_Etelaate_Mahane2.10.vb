@@ -80,7 +80,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
 
         dt_mohasebe = objDbfunctions.FunQry(" select * from p_M_Mohasebe_Hogog where code_estakhdam=" & Val(t1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and ((sal_jari=" & Val(t3.Text) & " and mah_jari<" & Val((c1.SelectedIndex)) + 1 & " )or sal_jari<" & Val(t3.Text) & ")  ")
-        Dim dt_mohasebeAval_shr As String = shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & set_mah(c1.SelectedIndex + 1).ToString() & "/10")
+        Dim dt_mohasebeAval_shr As String = shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString() & "/10")
         Dim dat_han_mohasebeAval_shr As Date = DateAdd(DateInterval.Month, -1, CDate(dt_mohasebeAval_shr))
         Dim dt_mohasebeAval_shr2 As String = MiladiToShamsi.tabdil(dat_han_mohasebeAval_shr.Year, dat_han_mohasebeAval_shr.Month, dat_han_mohasebeAval_shr.Day)
         If dt_mohasebe.Rows.Count > 0 Then
@@ -138,7 +138,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
 
 
-        dt = objDbfunctions.FunQry("select code from p_sal_mali where shoro<='" & Trim(t3.Text).Replace("'", "''") & "/" & set_mah(c1.SelectedIndex + 1).ToString() & "/01' and payan>='" & Trim(t3.Text).Replace("'", "''") & "/" & set_mah(c1.SelectedIndex + 1).ToString() & "/01'and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
+        dt = objDbfunctions.FunQry("select code from p_sal_mali where shoro<='" & Trim(t3.Text).Replace("'", "''") & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString() & "/01' and payan>='" & Trim(t3.Text).Replace("'", "''") & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString() & "/01'and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
         Dim salmali As Integer = 0
         If dt.Rows.Count > 0 Then
 
@@ -155,8 +155,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
 
         If NoeMali <> 0 Then
-            Dim noe_atf As String = Trim("shr_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString().ToString & "_" & Trim(t1.Text))
-            Dim noe_atf_ino As String = Trim("sph_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString().ToString)
+            Dim noe_atf As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString().ToString & "_" & Trim(t1.Text))
+            Dim noe_atf_ino As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString().ToString)
             If TDeh.Text <> "" Then
 
                 dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & noe_atf.Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")

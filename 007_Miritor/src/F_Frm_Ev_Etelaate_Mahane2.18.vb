@@ -28,7 +28,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         ' One month is subtracted from day 10 of the chosen month, which keeps the date clear of
         ' month edges so the result falls in the previous Shamsi month; tar is read as
         ' "yyyy/mm/...".
-        Dim day As Date = DateAdd(DateInterval.Month, -1, shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & set_mah(c1.SelectedIndex + 1).ToString & "/10"))
+        Dim day As Date = DateAdd(DateInterval.Month, -1, shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/10"))
         Dim tar As String = MiladiToShamsi.tabdil(day.Year, day.Month, day.Day)
         ' The previous-voucher check runs only when this employment code has payroll calculated
         ' for an earlier month, so a first month is never blocked.
@@ -54,8 +54,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         DataGridView1.ReadOnly = False
         کپیبهسایرپرسنلToolStripMenuItem.Enabled = True
         If set_narmafzar.NoeMali <> 0 Then
-            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-            Dim noe_atf2 = Trim("sph_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            Dim noe_atf2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & Replace(noe_atf, "'", "''") & "' and code_a='" & set_data.code_a & "' " & _
                     " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & _
                     "  ", ClsFunction.DataType.DataTable)

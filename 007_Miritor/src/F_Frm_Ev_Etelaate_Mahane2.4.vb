@@ -44,7 +44,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         dt_Avamel_Madadmaash_Nobat_dar_mah_gabl = objDbfunctions.FunQry(" select * from p_M_Mohasebe_Hogog where code_estakhdam=" & Val(t1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and ((sal_jari=" & Val(t3.Text) & " and mah_jari<" & Val(c1.SelectedIndex) + 1 & " )or sal_jari<" & Val(t3.Text) & ")  ", ClsFunction.DataType.DataTable)
 
         '[ساخت تاریخ ماه قبل]
-        tarikh_alavi = DateAdd(DateInterval.Month, -1, shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/" & "10"))
+        tarikh_alavi = DateAdd(DateInterval.Month, -1, CDate(shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/" & "10")))
 
         Dim tarikh_z As String
         tarikh_z = MiladiToShamsi.tabdil(tarikh_alavi.Year, tarikh_alavi.Month, tarikh_alavi.Day)

@@ -37,8 +37,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Dim noe_atf_, NameNoeAtf As String
             ' The voucher key joins the year, set_mah of the month and the employee code, each
             ' trimmed.
-            noe_atf_ = Trim("shr_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text) & "") 'نوع عطف 
-            NameNoeAtf = Trim("sph_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            noe_atf_ = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text) & "") 'نوع عطف 
+            NameNoeAtf = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
 
             ' When TDeh has text, the search is limited to the current unit's codes. Otherwise
             ' every unit is searched and the names of the dehyari holding a voucher are listed.

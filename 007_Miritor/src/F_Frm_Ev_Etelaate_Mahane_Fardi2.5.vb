@@ -141,7 +141,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             ' The day is pinned to 10 before adding a month, so Shamsi months of different lengths
             ' cannot skip or repeat a month when converting back.
             date_t = Mid(date_t, 1, 4) & "/" & Mid(date_t, 6, 2) & "/10"
-            date_safar = DateAdd(DateInterval.Month, 1, shamsi_to_miliadi.tabdil(date_t))
+            date_safar = DateAdd(DateInterval.Month, 1, CDate(shamsi_to_miliadi.tabdil(date_t)))
             date_t = MiladiToShamsi.tabdil(date_safar.Year, date_safar.Month, date_safar.Day)
         Next
     End Sub

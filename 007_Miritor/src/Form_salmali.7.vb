@@ -19,11 +19,11 @@ Partial Public Class Form_salmali
             Exit Sub
         End If
         ' The date is accepted only when the converted value passes IsDate.
-        If Not IsDate(ShamsiToMiladi(Trim(TextBoxX3.Text))) Then
+        If Not IsDate(shamsi_to_miliadi.tabdil(Trim(TextBoxX3.Text))) Then
             TextBoxX3.Focus()
             Exit Sub
         End If
-        If Not IsDate(ShamsiToMiladi(Trim(TextBoxX4.Text))) Then
+        If Not IsDate(shamsi_to_miliadi.tabdil(Trim(TextBoxX4.Text))) Then
             TextBoxX4.Focus()
             Exit Sub
         End If
@@ -475,10 +475,10 @@ Partial Public Class Form_salmali
             new1()
         End If
         Try
-            If DateDiff("d", ShamsiToMiladi(Trim(TextBoxX3.Text)), ShamsiToMiladi(Trim(TextBoxX4.Text))) < 364 Then
+            If DateDiff("d", shamsi_to_miliadi.tabdil(Trim(TextBoxX3.Text)), shamsi_to_miliadi.tabdil(Trim(TextBoxX4.Text))) < 364 Then
 
             End If
-            If DateDiff("d", ShamsiToMiladi(Trim(TextBoxX3.Text)), ShamsiToMiladi(Trim(TextBoxX4.Text))) > 364 Then
+            If DateDiff("d", shamsi_to_miliadi.tabdil(Trim(TextBoxX3.Text)), shamsi_to_miliadi.tabdil(Trim(TextBoxX4.Text))) > 364 Then
 
             End If
         Catch ex As Exception

@@ -122,7 +122,7 @@ Partial Public Class Form_salmali
 
             ' The year ends on 12/30 only when that date passes IsDate after conversion by
             ' ShamsiToMiladi. Otherwise the last day of the year is taken as 12/29.
-            If IsDate(ShamsiToMiladi(Trim(Val(Mid(ds.Tables("sal_mali2").Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/30")) = True Then
+            If IsDate(shamsi_to_miliadi.tabdil(Trim(Val(Mid(ds.Tables("sal_mali2").Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/30")) = True Then
                 TextBoxX4.Text = Trim(Val(Mid(ds.Tables("sal_mali2").Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/30"
             Else
                 TextBoxX4.Text = Trim(Val(Mid(ds.Tables("sal_mali2").Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/29"

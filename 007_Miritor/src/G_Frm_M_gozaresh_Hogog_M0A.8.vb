@@ -88,7 +88,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             sh_hokm_jari_Pay = Trim(sal.ToString & "/" & set_mah(mah) & "/" & "29")
         End If
         Dim miladi_date As Date
-        miladi_date = DateAdd(DateInterval.Month, -1, shamsi_to_miliadi.tabdil(sh_hokm_jari_Pay))
+        miladi_date = DateAdd(DateInterval.Month, -1, CDate(shamsi_to_miliadi.tabdil(sh_hokm_jari_Pay)))
 
         Dim sh_hokm_jari_Gozashte As String = MiladiToShamsi.tabdil(miladi_date.Year, miladi_date.Month, miladi_date.Day)
 

@@ -81,6 +81,13 @@ Partial Public Class set_data
     Public Shared name_shahr As String = ""
     Public Shared pish_shomare_shahr As String = ""
 
+    ''' <summary>The chosen payroll fiscal year (p_sal_mali.code), as the leave forms name it.</summary>
+    Public Shared ReadOnly Property salmali As Integer
+        Get
+            Return id_salmali
+        End Get
+    End Property
+
     ''' <summary>The start year of the chosen payroll fiscal year (p_sal_mali.shoro); 0 when none.</summary>
     Public Shared Function salsalmali() As Integer
         Dim dt As DataTable = FunQryCmd(Sql("select shoro from p_sal_mali where code=@code and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@code", id_salmali))
