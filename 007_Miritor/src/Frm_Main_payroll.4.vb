@@ -38,7 +38,7 @@ Partial Public Class Frm_Main_payroll
     ''' Fills the weekday, date and fiscal-year labels from the server date and loads the flag from
     ''' shercat. It also sets menu visibility by user code.
     ''' </summary>
-    Private Sub Form_Main_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Main_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         ' Turns the server date's weekday into its Persian name with a leading space. Every
         ' DayOfWeek value has a case, so s2 is always set before use. Each GoTo only leaves the
@@ -206,7 +206,7 @@ out:
         M_Frm_As_Asnad_Riz.Dispose()
     End Sub
 
-    Private Sub AsnadSadershodeh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AsnadSadershodeh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsnadSadershodeh.Click
         setNoeNarmafzar()
         M_Frm_As_Asnad.ShowDialog()
         M_Frm_As_Asnad.Dispose()
@@ -249,31 +249,31 @@ out:
 
     End Sub
 
-    Private Sub سندپرداختعلیالحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub سندپرداختعلیالحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندپرداختعلیالحسابToolStripMenuItem.Click
         setNoeNarmafzar()
         M_Frm_As_Pardakht_alalhasab.ShowDialog()
         M_Frm_As_Pardakht_alalhasab.Dispose()
 
     End Sub
 
-    Private Sub لیستحقوقجهتبانکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub لیستحقوقجهتبانکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles لیستحقوقجهتبانکToolStripMenuItem.Click
         setNoeNarmafzar()
         G_Frm_list_hogog_bang.ShowDialog()
         G_Frm_list_hogog_bang.Dispose()
 
     End Sub
 
-    Private Sub سازمانهایمرتبطToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub سازمانهایمرتبطToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سازمانهایمرتبطToolStripMenuItem1.Click
         B_Frm_sazeman.ShowDialog()
         B_Frm_sazeman.Dispose()
     End Sub
 
-    Private Sub انواعاستخدامToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub انواعاستخدامToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles انواعاستخدامToolStripMenuItem1.Click
         B_Frm_Estekhtam.ShowDialog()
         B_Frm_Estekhtam.Dispose()
     End Sub
 
-    Private Sub اصلاحاطلاعاتورودیماهانهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub اصلاحاطلاعاتورودیماهانهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles اصلاحاطلاعاتورودیماهانهToolStripMenuItem.Click
         Try
             setNoeNarmafzar()
             F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi.ShowDialog()
@@ -284,7 +284,7 @@ out:
 
     End Sub
 
-    Private Sub گزارشمعوقهحقوقToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub گزارشمعوقهحقوقToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گزارشمعوقهحقوقToolStripMenuItem.Click
         Try
             setNoeNarmafzar()
             G_Frm_M_Mohasebe_moavage.ShowDialog()
@@ -295,38 +295,38 @@ out:
 
     End Sub
 
-    Private Sub ButtonItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem16.Click
         setNoeNarmafzar()
         G_Frm_M_gozaresh_Hogog01a.ShowDialog()
         G_Frm_M_gozaresh_Hogog01a.Dispose()
     End Sub
 
-    Private Sub ButtonItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem26.Click
         setNoeNarmafzar()
         G_Frm_list_hogog_bang.ShowDialog()
         G_Frm_list_hogog_bang.Dispose()
 
     End Sub
 
-    Private Sub ButtonItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem18.Click
         setNoeNarmafzar()
         G_Frm_M_gozaresh_Hogog3.ShowDialog()
         G_Frm_M_gozaresh_Hogog3.Dispose()
     End Sub
 
-    Private Sub ButtonItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem17.Click
         setNoeNarmafzar()
         G_Frm_M_gozaresh_Hogog2.ShowDialog()
         G_Frm_M_gozaresh_Hogog2.Dispose()
     End Sub
 
-    Private Sub ButtonItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem19.Click
         setNoeNarmafzar()
         G_Frm_M_gozaresh_Hogog1.ShowDialog()
         G_Frm_M_gozaresh_Hogog1.Dispose()
     End Sub
 
-    Private Sub راهنماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub راهنماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles راهنماToolStripMenuItem.Click
         Try
             ' Opens the help page with the program associated with .htm files. A missing file or
             ' bad path is swallowed without a message.
@@ -341,7 +341,7 @@ out:
         End Try
     End Sub
 
-    Private Sub ButtonItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem23.Click
         If id_salmali = 0 Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالي را انتخاب نمائيد", "خطا", _
                MessageBoxButtons.OK, _
@@ -359,40 +359,40 @@ out:
 
     End Sub
 
-    Private Sub pardakhteMaliat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pardakhteMaliat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteMaliat.Click
         setNoeNarmafzar()
         Form_P_Pardakhte_Maliat.ShowDialog()
 
     End Sub
 
-    Private Sub pardakhteBime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pardakhteBime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteBime.Click
         setNoeNarmafzar()
         Form_P_Pardakhte_Bime.ShowDialog()
 
     End Sub
 
-    Private Sub ButtonItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem25.Click
         setNoeNarmafzar()
         G_Frm_M_ListMaliyat.ShowDialog()
     End Sub
 
-    Private Sub ButtonItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem22.Click
         setNoeNarmafzar()
         M_Frm_As_Pardakht_Hogog1A.ShowDialog()
     End Sub
 
-    Private Sub ButtonItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem28.Click
         setNoeNarmafzar()
         G_Frm_M_ListBimeBazneshashtegi.ShowDialog()
     End Sub
 
-    Private Sub ButtonItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem31.Click
         setNoeNarmafzar()
         Frm_ItemMahmol.ShowDialog()
 
     End Sub
 
-    Private Sub ButtonItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem32.Click
         Frm_KososoiyatAvamelG.ShowDialog()
     End Sub
 
@@ -400,7 +400,7 @@ out:
 
     End Sub
 
-    Private Sub عیدیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub عیدیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles عیدیToolStripMenuItem.Click
         setNoeNarmafzar()
         F_Frm_Ev_Etelaate_Eide.ShowDialog()
         F_Frm_Ev_Etelaate_Eide.Dispose()
