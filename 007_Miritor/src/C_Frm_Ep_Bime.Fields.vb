@@ -1,5 +1,6 @@
 ' Controls that C_Frm_Ep_Bime's designer code creates or its Handles clauses name, declared nowhere else.
 Partial Public Class C_Frm_Ep_Bime
+    Private components As System.ComponentModel.IContainer
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn

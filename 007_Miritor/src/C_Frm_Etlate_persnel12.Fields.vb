@@ -1,5 +1,6 @@
 ' Controls that C_Frm_Etlate_persnel12's designer code creates or its Handles clauses name, declared nowhere else.
 Partial Public Class C_Frm_Etlate_persnel12
+    Private components As System.ComponentModel.IContainer
     Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
     Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator

@@ -1,5 +1,6 @@
 ' Controls that Form_tarif_hasab_Vabaste's designer code creates or its Handles clauses name, declared nowhere else.
 Partial Public Class Form_tarif_hasab_Vabaste
+    Private components As System.ComponentModel.IContainer
     Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
