@@ -125,10 +125,10 @@ Partial Public Class C_Frm_Etlate_persnel12
 
         End If
         ' A deactivation date is required, and must be valid, only when CheckBox8 is ticked.
-        If CheckBox8.Checked = True And IsDate(shamsi_to_miliadi.tabdil(TextboxX_fensaroAll1.Text)) = False Then
+        If CheckBox8.Checked = True And IsDate(shamsi_to_miliadi.tabdil(TextboxX_chekadAll1.Text)) = False Then
             Pmsgbox.ShowMessage(1, "لطفا تاریخ غیر فعال را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error,
                    MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll1.Focus() : Exit Sub
+            TextboxX_chekadAll1.Focus() : Exit Sub
         End If
 
         If CheckBox8.Checked = True Then
@@ -136,9 +136,9 @@ Partial Public Class C_Frm_Etlate_persnel12
             ' Takes the year from characters 1 to 4 and the month from characters 6 and 7, which
             ' assumes yyyy/mm/dd. For a month of "05", salary rows from a later year, or from
             ' months 5 to 12 of the same year, block deactivation.
-            read_hogog = objDbfunctions.FunQry(" select  code_p from p_M_Mohasebe_Hogog where code_p='" & Replace(TextBox1.Text.Trim, "'", "''") & "' and (  sal_jari>" & Val(Mid(TextboxX_fensaroAll1.Text, 1, 4)).ToString _
-                & " or ( sal_jari=" & Val(Mid(TextboxX_fensaroAll1.Text, 1, 4)).ToString _
-                & " and  mah_jari>=" & Val(Mid(TextboxX_fensaroAll1.Text, 6, 2)).ToString _
+            read_hogog = objDbfunctions.FunQry(" select  code_p from p_M_Mohasebe_Hogog where code_p='" & Replace(TextBox1.Text.Trim, "'", "''") & "' and (  sal_jari>" & Val(Mid(TextboxX_chekadAll1.Text, 1, 4)).ToString _
+                & " or ( sal_jari=" & Val(Mid(TextboxX_chekadAll1.Text, 1, 4)).ToString _
+                & " and  mah_jari>=" & Val(Mid(TextboxX_chekadAll1.Text, 6, 2)).ToString _
                 & " ) )       " _
                 & " and    code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " _
                                     , ClsFunction.DataType.DataTable)
@@ -146,7 +146,7 @@ Partial Public Class C_Frm_Etlate_persnel12
             If read_hogog.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "بعد از تاریخ فوق حقوق ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error,
                    MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll1.Focus()
+                TextboxX_chekadAll1.Focus()
                 Exit Sub
             End If
         End If
@@ -238,7 +238,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
 
         ' The deactivation date text is stored even when CheckBox8 is unticked.
-        cmd.Parameters.AddWithValue("@DateG_fal", Trim(TextboxX_fensaroAll1.Text))
+        cmd.Parameters.AddWithValue("@DateG_fal", Trim(TextboxX_chekadAll1.Text))
 
 
         ' If there is no image or saving it fails, the stream stays empty and an empty byte array

@@ -327,10 +327,10 @@ Partial Class C_Frm_Etlate_persnel12
         If CheckBox8.Checked Then
 
             LabelX18.Visible = True
-            TextboxX_fensaroAll1.Visible = True
+            TextboxX_chekadAll1.Visible = True
         Else
             LabelX18.Visible = False
-            TextboxX_fensaroAll1.Visible = False
+            TextboxX_chekadAll1.Visible = False
         End If
     End Sub
 

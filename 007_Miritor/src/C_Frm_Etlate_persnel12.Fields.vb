@@ -1,6 +1,9 @@
 ' Controls that C_Frm_Etlate_persnel12's designer code creates or its Handles clauses name, declared nowhere else.
 Partial Public Class C_Frm_Etlate_persnel12
     Private components As System.ComponentModel.IContainer
+    ''' <summary>The cities of issue and of birth chosen in Frm_liste_shahrha (country, province, city codes).</summary>
+    Public code_keshvar_sodor, code_ostan_sodor, code_shahr_sodor As Integer
+    Public code_keshvar_tavalod, code_ostan_tavalod, code_shahr_tavalod As Integer
     Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
     Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator

@@ -152,9 +152,9 @@ Public Class F1_Frm_Sazeman
                 ' "12a" gives 12, and an empty cell gives 0. A missing cell value throws and is
                 ' swallowed, leaving the dialog open with nothing passed back.
                 Miritor.A_Frm_Bank.code_sazeman = Val(DataGridView1.CurrentRow.Cells(3).Value.ToString)
-                Miritor.A_Frm_Bank.TextboxX_fensaroAll8.Text = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString)
-                Miritor.A_Frm_Bank.TextboxX_fensaroAll2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                Miritor.A_Frm_Bank.TextboxX_fensaroAll5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                Miritor.A_Frm_Bank.TextboxX_chekadAll8.Text = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString)
+                Miritor.A_Frm_Bank.TextboxX_chekadAll2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+                Miritor.A_Frm_Bank.TextboxX_chekadAll5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 Miritor.A_Frm_Bank.code_shobe = Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)
                 Me.Close()
             End If

@@ -2,4 +2,5 @@
 Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton17 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents t2 As fensaro.TextboxX_fensaroAll
 End Class

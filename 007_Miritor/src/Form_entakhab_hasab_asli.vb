@@ -338,7 +338,7 @@ Public Class Form_entakhab_hasab_asli
             ' Bank and sazeman callers only get their fields and boxes filled; nothing is saved to
             ' the database here.
             If active_form = "A_Frm_Bank" Then
-                A_Frm_Bank.TextboxX_fensaroAll6.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                A_Frm_Bank.TextboxX_chekadAll6.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 A_Frm_Bank.TextBoxX1.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
                 A_Frm_Bank.code_g = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
                 A_Frm_Bank.code_k = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
