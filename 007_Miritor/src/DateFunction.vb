@@ -277,7 +277,7 @@ Public Class DateFunction
 
     End Function
 
-    Public Shared Function controle_tarikh_system(ByRef tarikh As String, ByVal onvan As String) As Boolean
+    Public Shared Function controle_tarikh_system(ByRef tarikh As String, Optional ByVal onvan As String = "") As Boolean
         If Not IsDate(Bravara.shamsi_to_miliadi.tabdil(Trim(tarikh))) Then
             Pmsgbox.ShowMessage(1, " لطفا تاریخ " & onvan & " را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return Nothing

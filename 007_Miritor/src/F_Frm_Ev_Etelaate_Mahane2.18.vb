@@ -28,7 +28,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         ' One month is subtracted from day 10 of the chosen month, which keeps the date clear of
         ' month edges so the result falls in the previous Shamsi month; tar is read as
         ' "yyyy/mm/...".
-        Dim day As Date = DateAdd(DateInterval.Month, -1, shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/10"))
+        Dim day As Date = DateAdd(DateInterval.Month, -1, CDate(shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/10")))
         Dim tar As String = MiladiToShamsi.tabdil(day.Year, day.Month, day.Day)
         ' The previous-voucher check runs only when this employment code has payroll calculated
         ' for an earlier month, so a first month is never blocked.

@@ -115,7 +115,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
         ' DateDiff counts Gregorian month boundaries between the first of the effective month and
         ' the issue date. That count is how many months the loop walks.
-        s = DateDiff(DateInterval.Month, shamsi_to_miliadi.tabdil(Mid(date_ejra, 1, 7) & "/01"), shamsi_to_miliadi.tabdil(date_sodor))
+        s = DateDiff(DateInterval.Month, CDate(shamsi_to_miliadi.tabdil(Mid(date_ejra, 1, 7) & "/01")), CDate(shamsi_to_miliadi.tabdil(date_sodor)))
         date_t = date_ejra
         date_t = date_ejra
         ' The loop counter is the public field i, so callers reading i afterwards see the loop's

@@ -243,7 +243,7 @@ Public Class Form_zamayemDeh
             Exit Sub
         End Try
 
-        If Pmsgbox.ShowMessage(1, "آیا می خواهید فایل مورد نظر حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید فایل مورد نظر حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
 

@@ -138,7 +138,7 @@ Public Class G_Frm_list_hogog_bang
     ''' so it is disposed here.
     ''' </summary>
     Private Sub te1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles te1.KeyDown
-        If e.KeyCode = Windows.Forms.Keys.F1 Then
+        If e.KeyCode = System.Windows.Forms.Keys.F1 Then
             F1_Frm_estekhdam1.frm_name = "G_Frm_list_hogog_bang"
             F1_Frm_estekhdam1.ShowDialog()
             F1_Frm_estekhdam1.Dispose()

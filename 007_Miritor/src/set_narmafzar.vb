@@ -3,7 +3,7 @@
 ''' payroll (NoeMali 1 municipality, 2 organisation, 3 village council, 4 general, 5 council).
 ''' </summary>
 Public Module set_narmafzar
-    Public NoeMali As Integer
+    Public Property NoeMali As Integer
     Public dabirkhane As Boolean
     Public payrol As Boolean
     ''' <summary>Village-council information module (Fensaro's flag).</summary>
