@@ -253,19 +253,19 @@ Public Class F1_Frm_estekhdam1
 
             End If
             If frm_name = "M_Frm_As_Pardakht_Hogog_Per1m" Then
-                M_Frm_As_Pardakht_Hogog_Per1.TextboxX_chekadAll2.Text = ""
-                M_Frm_As_Pardakht_Hogog_Per1.TextboxX_chekadAll2.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                M_Frm_As_Pardakht_Hogog_Per1A.TextboxX_chekadAll2.Text = ""
+                M_Frm_As_Pardakht_Hogog_Per1A.TextboxX_chekadAll2.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
             End If
 
             If frm_name = "Frm_ItemMahmol" Then
-                Frm_ItemMahmol.te1.Text = ""
-                Frm_ItemMahmol.te1.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                Frm_KososoiyatAvamel.te1.Text = ""
+                Frm_KososoiyatAvamel.te1.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
             End If
             If frm_name = "Frm_KososoiyatAvamel" Then
-                Frm_KososoiyatAvamelG.te1.Text = ""
-                Frm_KososoiyatAvamelG.te1.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                Frm_KososoiyatAvamel.te1.Text = ""
+                Frm_KososoiyatAvamel.te1.Text = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
             End If
             Me.Close()

@@ -114,7 +114,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
 
 
-        dt = objDbfunctions.FunQry("select code from p_sal_mali where shoro<='" & Trim(t3.Text).Replace("'", "''") & "/" & set_mah(c1.SelectedIndex + 1).ToString & "/01' and payan>='" & Trim(t3.Text).Replace("'", "''") & "/" & set_mah(c1.SelectedIndex + 1).ToString & "/01'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("select code from p_sal_mali where shoro<='" & Trim(t3.Text).Replace("'", "''") & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/01' and payan>='" & Trim(t3.Text).Replace("'", "''") & "/" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "/01'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         Dim salmali As Integer = 0
         If dt.Rows.Count > 0 Then
             salmali = Val(dt.Rows(0).Item(0).ToString)
@@ -128,8 +128,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         Dim sph_sanad As String
         If set_narmafzar.NoeMali <> 0 Then
 
-            sh_sanad = Trim("shr_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-            sph_sanad = Trim("sph_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            sh_sanad = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            sph_sanad = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & sh_sanad.Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
 

@@ -78,10 +78,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
             ' The voucher key is "shr_", then the year, then set_mah of the month number, then the
             ' employment code, joined by underscores.
-            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
             sh = Trim(sh)
 
-            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
             she = Trim(she)
 
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & SqlText(sh) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -115,10 +115,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
         If NoeMali Then
 
-            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
             sh = Trim(sh)
 
-            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
             she = Trim(she)
         End If
 

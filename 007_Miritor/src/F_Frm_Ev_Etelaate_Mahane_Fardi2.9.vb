@@ -37,8 +37,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         ' The voucher check runs only when NoeMali is nonzero. A voucher is recognised by noe_atf
         ' "shr_<year>_<month>_<employment>", with the month formatted by set_mah.
         If NoeMali <> 0 Then
-            tit1 = Trim("shr_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-            tit2 = Trim("sph_" & Trim(t3.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            tit1 = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            tit2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
 
 
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & tit1.Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)

@@ -388,12 +388,12 @@ out:
 
     Private Sub ButtonItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem31.Click
         setNoeNarmafzar()
-        Frm_ItemMahmol.ShowDialog()
+        Frm_KososoiyatAvamel.ShowDialog()
 
     End Sub
 
     Private Sub ButtonItem32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem32.Click
-        Frm_KososoiyatAvamelG.ShowDialog()
+        Frm_KososoiyatAvamel.ShowDialog()
     End Sub
 
     Private Sub اطلاعاتگروهیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
