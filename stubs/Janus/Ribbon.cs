@@ -184,11 +184,52 @@ namespace Janus.Windows.Ribbon
         public void BeginInit() { initializing = true; }
         public void EndInit() { initializing = false; Rebuild(); }
 
+        private ShortcutFilter shortcuts;
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            if (shortcuts == null) { shortcuts = new ShortcutFilter(this); Application.AddMessageFilter(shortcuts); }
+        }
+
+        protected override void OnHandleDestroyed(EventArgs e)
+        {
+            if (shortcuts != null) { Application.RemoveMessageFilter(shortcuts); shortcuts = null; }
+            base.OnHandleDestroyed(e);
+        }
+
+        /// <summary>A key press in the ribbon's form that is a command's Shortcut presses that command.</summary>
+        private class ShortcutFilter : IMessageFilter
+        {
+            private readonly Ribbon ribbon;
+            public ShortcutFilter(Ribbon ribbon) { this.ribbon = ribbon; }
+
+            public bool PreFilterMessage(ref Message m)
+            {
+                if (m.Msg != 0x0100 && m.Msg != 0x0104) return false;
+                Form form = ribbon.FindForm();
+                if (form == null || !form.ContainsFocus) return false;
+                Shortcut key = (Shortcut)((int)(long)m.WParam | (int)Control.ModifierKeys);
+                foreach (RibbonTab tab in ribbon.Tabs)
+                    foreach (RibbonGroup group in tab.Groups)
+                        foreach (CommandBase command in group.Commands)
+                            if (command.Shortcut == key && command.Shortcut != Shortcut.None && command.Visible && command.Enabled)
+                            {
+                                command.PerformClick();
+                                return true;
+                            }
+                return false;
+            }
+        }
+
         private void Rebuild()
         {
             if (initializing) return;
+            int selected = tabs.SelectedIndex;
             tabs.SuspendLayout();
             tabs.TabPages.Clear();
+            shownButtons.Clear();
+            groupOf.Clear();
             foreach (RibbonTab tab in Tabs)
             {
                 tab.Changed -= TabChanged;
@@ -210,10 +251,25 @@ namespace Janus.Windows.Ribbon
                 page.Controls.Add(row);
                 tabs.TabPages.Add(page);
             }
+            if (selected >= 0 && selected < tabs.TabPages.Count) tabs.SelectedIndex = selected;
             tabs.ResumeLayout();
         }
 
         private void TabChanged(object sender, EventArgs e) { Rebuild(); }
+
+        private readonly Dictionary<CommandBase, Button> shownButtons = new Dictionary<CommandBase, Button>();
+        private readonly Dictionary<CommandBase, RibbonGroup> groupOf = new Dictionary<CommandBase, RibbonGroup>();
+        private readonly HashSet<CommandBase> wired = new HashSet<CommandBase>();
+
+        private void ShowCommand(CommandBase c)
+        {
+            Button button;
+            if (!shownButtons.TryGetValue(c, out button)) return;
+            button.Text = c.Text;
+            button.Image = c.LargeImage ?? c.Image;
+            button.Visible = c.Visible;
+            button.Enabled = c.Enabled;
+        }
 
         private Control GroupBoxFor(RibbonGroup group)
         {
@@ -226,25 +282,24 @@ namespace Janus.Windows.Ribbon
             buttons.FlowDirection = FlowDirection.LeftToRight;
             foreach (CommandBase command in group.Commands)
             {
-                CommandBase c = command;
                 Button button = new Button();
                 button.AutoSize = true;
                 button.TextImageRelation = TextImageRelation.ImageAboveText;
-                Action show = delegate
-                {
-                    button.Text = c.Text;
-                    button.Image = c.LargeImage ?? c.Image;
-                    button.Visible = c.Visible;
-                    button.Enabled = c.Enabled;
-                };
-                show();
-                c.Changed += delegate { show(); };
+                CommandBase c = command;
                 button.Click += delegate { c.PerformClick(); };
-                c.Pressed += delegate(object s, CommandEventArgs e)
+                shownButtons[c] = button;
+                groupOf[c] = group;
+                if (wired.Add(c))
                 {
-                    group.OnCommandPressed(e);
-                    if (CommandClick != null) CommandClick(this, e);
-                };
+                    c.Changed += delegate { ShowCommand(c); };
+                    c.Pressed += delegate(object s, CommandEventArgs e)
+                    {
+                        RibbonGroup g;
+                        if (groupOf.TryGetValue(c, out g)) g.OnCommandPressed(e);
+                        if (CommandClick != null) CommandClick(this, e);
+                    };
+                }
+                ShowCommand(c);
                 buttons.Controls.Add(button);
             }
             box.Controls.Add(buttons);
@@ -284,19 +339,28 @@ namespace Janus.Windows.Ribbon
             foreach (CommandBase c in RightPanelCommands) Items.Add(LabelFor(c, true));
         }
 
+        private readonly Dictionary<CommandBase, ToolStripStatusLabel> labels = new Dictionary<CommandBase, ToolStripStatusLabel>();
+
         private ToolStripItem LabelFor(CommandBase command, bool right)
         {
-            ToolStripStatusLabel label = new ToolStripStatusLabel();
-            Action show = delegate
+            ToolStripStatusLabel label;
+            if (!labels.TryGetValue(command, out label))
             {
-                label.Text = command.Text;
-                label.Image = command.Image;
-                label.Visible = command.Visible;
-            };
-            show();
-            command.Changed += delegate { show(); };
-            label.Click += delegate { command.PerformClick(); };
+                label = new ToolStripStatusLabel();
+                labels[command] = label;
+                command.Changed += delegate { ShowLabel(command); };
+                label.Click += delegate { command.PerformClick(); };
+            }
+            ShowLabel(command);
             return label;
+        }
+
+        private void ShowLabel(CommandBase command)
+        {
+            ToolStripStatusLabel label = labels[command];
+            label.Text = command.Text;
+            label.Image = command.Image;
+            label.Visible = command.Visible;
         }
     }
 
