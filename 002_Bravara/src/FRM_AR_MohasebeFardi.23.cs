@@ -5,14 +5,13 @@ using System.Windows.Forms;
 using CrystalDecisions.CrystalReports.Engine;
 using CrystalDecisions.Shared;
 using DevComponents.DotNetBar.Controls;
-using FensaroTextbox;
+using fensaro;
 using Janus.Data;
 using Janus.Windows.GridEX;
 using System.Data.Sql;
 using System.Data.SqlClient;
 using DevComponents.DotNetBar;
 using Janus.Windows.UI;
-using Fensaro.HesabdariFunctions;
 namespace Bravara
 {
     public partial class Frm_AR_MohasebeFardi : Form

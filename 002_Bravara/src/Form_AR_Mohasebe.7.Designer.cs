@@ -2,9 +2,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
-using FensaroTextbox;
-using FensaroEshterakDBDataSetTableAdapters;
-using FensaroTamasDataSetTableAdapters;
+using fensaro;
 
 
 using DevComponents.DotNetBar;
