@@ -374,6 +374,7 @@ namespace Janus.Windows.Ribbon
         public Office2007ColorScheme Office2007ColorScheme { get; set; }
         public Color Office2007CustomColor { get; set; }
         public string DocumentName { get; set; }
+        public string ApplicationName { get; set; }
         public Font TitleBarFont { get; set; }
 
         public void BeginInit() { }
