@@ -160,7 +160,7 @@ namespace Janus.Windows.GridEX
             {
                 dataMember = value ?? "";
                 Defined = true;
-                Shown.DataPropertyName = dataMember;
+                grid.BindShown(this);
                 if (caption == null) Shown.HeaderText = dataMember;
                 if (string.IsNullOrEmpty(key)) Shown.Name = dataMember;
                 grid.ColumnDefined();
