@@ -1,10 +1,9 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using Fensaro;
 using FarsiMessageBox;
-using FarsiRichTextBox;
 using System.Data.SqlClient;
 using System.Security.Cryptography;
 namespace Bravara
