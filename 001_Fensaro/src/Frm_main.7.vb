@@ -5,7 +5,6 @@ Imports fensaro_secretariat.ClsFunction
 Imports System.Data.SqlClient
 Imports Janus.Data
 Imports Janus.Data.ADODB
-Imports Janus
 Imports Janus.Windows.GridEX
 Imports DevComponents.DotNetBar
 Imports System.IO
