@@ -99,7 +99,7 @@ Public Class DateFunction
         Dim diffrence As Long = 0
 
         Try
-            diffrence = DateDiff(DateInterval.Day, DateValue(Bravara.shamsi_to_miliadi.tabdil(tarikh2)), DateValue(Bravara.shamsi_to_miliadi.tabdil(tarikh1)))
+            diffrence = DateDiff(DateInterval.Day, DateValue(fensaro.shamsi_to_miliadi.tabdil(tarikh2)), DateValue(fensaro.shamsi_to_miliadi.tabdil(tarikh1)))
 
         Catch ex As Exception
 
@@ -177,7 +177,7 @@ Public Class DateFunction
     End Function
 
     Public Shared Function dayeOfWeek_rooz(ByVal shamsi_date As String) As String
-        Dim miladi_date As Date = CDate(Bravara.shamsi_to_miliadi.tabdil(Trim(shamsi_date)))
+        Dim miladi_date As Date = CDate(fensaro.shamsi_to_miliadi.tabdil(Trim(shamsi_date)))
         Dim name_rooz As String = ""
         Select Case Val(miladi_date.DayOfWeek)
             Case 6
@@ -278,7 +278,7 @@ Public Class DateFunction
     End Function
 
     Public Shared Function controle_tarikh_system(ByRef tarikh As String, ByVal onvan As String) As Boolean
-        If Not IsDate(Bravara.shamsi_to_miliadi.tabdil(Trim(tarikh))) Then
+        If Not IsDate(fensaro.shamsi_to_miliadi.tabdil(Trim(tarikh))) Then
             Pmsgbox.ShowMessage(1, " لطفا تاریخ " & onvan & " را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return Nothing
         End If
@@ -296,29 +296,29 @@ Public Class DateFunction
 
     Public Shared Function controle_tarikh_rooz(ByRef tarikh As String, ByVal onvan As String, Optional ByVal sharte_delkhah As String = ">=now") As Boolean
         Dim check As Boolean = True
-        If Not IsDate(Bravara.shamsi_to_miliadi.tabdil(Trim(tarikh))) Then
+        If Not IsDate(fensaro.shamsi_to_miliadi.tabdil(Trim(tarikh))) Then
             Pmsgbox.ShowMessage(1, " لطفا تاریخ " & onvan & " را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
         End If
 
         Select Case sharte_delkhah
             Case "<now"
-                If tarikh >= Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
+                If tarikh >= fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
                     Pmsgbox.ShowMessage(1, "تاریخ " & onvan & " نمی تواند بزرگتر یا مساوی تاریخ روز باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     check = False
                 End If
             Case ">now"
-                If tarikh <= Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
+                If tarikh <= fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
                     Pmsgbox.ShowMessage(1, "تاریخ " & onvan & " نمی تواند کوچکتر یا مساوی تاریخ روز باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     check = False
                 End If
             Case "<=now"
-                If tarikh > Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
+                If tarikh > fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
                     Pmsgbox.ShowMessage(1, "تاریخ " & onvan & " نمی تواند بزرگتر از تاریخ روز باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     check = False
                 End If
             Case ">=now"
-                If tarikh < Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
+                If tarikh < fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day) Then
                     Pmsgbox.ShowMessage(1, "تاریخ " & onvan & " نمی تواند کوچکتر از تاریخ روز باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     check = False
                 End If
@@ -329,7 +329,7 @@ Public Class DateFunction
     End Function
     Public Shared Function controle_tarikh_rooz(ByRef sal As Integer, ByRef mah As Integer, ByVal onvan As String, Optional ByVal sharte_delkhah As String = ">=now") As Boolean
         Dim check As Boolean = True
-        Dim tarikh_rooz As String = Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
+        Dim tarikh_rooz As String = fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
         tarikh_rooz = Trim(Mid(tarikh_rooz, 1, 7))
         Dim tarikh As String = ""
         If mah < 10 Then
@@ -381,7 +381,7 @@ Public Class DateFunction
         Dim check As Boolean = True
 
         Dim dt_p As New DataTable
-        dt_p = objDbfunctions.Exec_SP(1, "Persnel_motabar", "@date_rooz", Trim(Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), "", 0, "", 0, "", "")
+        dt_p = objDbfunctions.Exec_SP(1, "Persnel_motabar", "@date_rooz", Trim(fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), "", 0, "", 0, "", "")
         dt_p.DefaultView.RowFilter = " code_p ='" & Replace(code_p, "'", "''") & "'"
         If dt_p.DefaultView.Count < 1 Then
             check = False
@@ -533,7 +533,7 @@ Public Class DateFunction
             Array_mah(0, 2) = Val(dt.Rows(0).Item(0).ToString)
         End If
 
-        If Val(Mid(shoro, 1, 4)) >= Val(Mid(Trim(Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), 1, 4)) Then
+        If Val(Mid(shoro, 1, 4)) >= Val(Mid(Trim(fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), 1, 4)) Then
             Array_mah(0, 3) = Array_mah(0, 0) - Array_mah(0, 2)
         ElseIf (Array_mah(0, 0) - Array_mah(0, 2)) > (Array_mah(0, 1)) Then
             Array_mah(0, 3) = (Array_mah(0, 1))
@@ -618,7 +618,7 @@ Public Class DateFunction
                 Array_mah(Array_index, 2) = Val(dt.Rows(0).Item(0).ToString)
             End If
 
-            If i >= Val(Mid(Trim(Bravara.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), 6, 2)) And code_salmali = salmali Then
+            If i >= Val(Mid(Trim(fensaro.MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)), 6, 2)) And code_salmali = salmali Then
                 Array_mah(Array_index, 3) = Array_mah(Array_index, 0) - Array_mah(Array_index, 2)
             ElseIf (Array_mah(Array_index, 0) - Array_mah(Array_index, 2)) > (Array_mah(Array_index, 1)) Then
                 Array_mah(Array_index, 3) = (Array_mah(Array_index, 1))
