@@ -1349,8 +1349,24 @@ GROUP BY sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.cod
          sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy)
 GO
 
--- SelbeTo calls tafrig_bodje_11 but never creates or alters it here: calriro's own text of it.
-CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+-- Revenue realised to @date per revenue head of the villages in report scope @Id, in thousand rials,
+-- with its current and development shares under the approved and the amended budget (SelbeTo's
+-- Frm_GozareshTajmi.12 reads by position: 0 name, 1 realised, 2/3 approved current/development
+-- share, 4 head code, 5/6 amended current/development share).
+CREATE PROCEDURE [dbo].[tafrig_bodje_11] (@sal int, @date char(10), @Id int) AS
+SELECT b.name_m,
+       ROUND(SUM(ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) / 1000, 0) AS jam_vosoli,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jari_m) / 100000, 0) AS sahm_jar_m,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jari_m)) / 100000, 0) AS sahm_omrani_m,
+       b.code_hm,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jarie_motamem) / 100000, 0) AS sahm_jar_motamem,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jarie_motamem)) / 100000, 0) AS sahm_omrani_motamem
+FROM dbo.budje_pishnahadi_daramad_show AS b
+     LEFT OUTER JOIN dbo.sanad_jam(@date, @Id) AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k
+        AND s.code_m = b.code_m AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh
+        AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+WHERE b.salmali = @sal AND b.code_g = 7 AND b.Id = @Id
+GROUP BY b.code_g, b.code_k, b.code_m, b.name_m, b.code_hm
 GO
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.

@@ -5977,6 +5977,65 @@ FROM dbo.code_hasab AS c
 WHERE c.salmali = @salmali)
 GO
 
+-- Leave taken from @shoro to @payan in fiscal year @code_salmali by staff of employment type
+-- @code_estekhdam (DateFunction sums Qi, the days of each permit, per person and leave type);
+-- a permit reaches its person through the decree it was issued under (sh_hokm).
+CREATE FUNCTION [dbo].[For_morakhasi_rafte_jadid] (@shoro char(10), @payan char(10), @code_salmali int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT h.code_p, m.code_morakhasi, m.jam_rooz AS Qi, m.start_date, m.end_date, m.shomare, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_av_morakhasi_mojavez AS m
+     INNER JOIN dbo.p_Ev_Ahkam_Moshakhasat AS h ON h.sh_hokm = m.sh_hokm AND h.code_a = m.code_a AND h.code_sh = m.code_sh AND h.code_b = m.code_b AND h.code_da = m.code_da AND h.code_dy = m.code_dy
+WHERE m.salmali = @code_salmali AND m.start_date >= @shoro AND m.start_date <= @payan
+  AND h.code_estakhdam = @code_estekhdam AND ISNULL(m.flag, 0) = 0)
+GO
+
+-- Leave balances of fiscal year @salmali for the carry-over grid (D_Frm_Av_Morakhasi_Entegal binds
+-- code_p, name_p, name_karkard, mande_rooz/saat/dagige, code_morakhasi) of staff of employment type
+-- @code_estekhdam in service on @tarikh.
+CREATE FUNCTION [dbo].[morakhasi_entegal_dg_show] (@tarikh char(10), @salmali int, @sal int, @mah int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT p.code_p, p.name_p + N' ' + p.family_p AS name_p, m.name_karkard, CAST(a.rooz AS int) AS mande_rooz,
+       CAST(a.saat AS int) AS mande_saat, CAST(a.dagige AS int) AS mande_dagige, m.code_morakhasi, a.code_a, a.code_sh, a.code_b, a.code_da, a.code_dy
+FROM dbo.p_av_morakhasie_avale_dore AS a
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
+WHERE a.salmali = @salmali
+  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikh, @tarikh) AS t
+        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy))
+GO
+
+-- Leave types with the settings in force in month @sal/@mah (F1_Frm_morakhasiha's pickers).
+CREATE FUNCTION [dbo].[morakhasie_motabar_avaldore] (@sal int, @mah int) RETURNS table AS RETURN (
+SELECT m.name_karkard, m.noe_morakhasi, CAST(NULL AS nvarchar(50)) AS mabna, m.megyas, m.code_morakhasi, k.code_khososiat,
+       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
+       m.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_morakhasi_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = k.code_morakhasi AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
+        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
+GO
+
+-- Current-expense budget of the budget forms (Form_Budget_Pishnahadi_Hazine_Jari99): the rows of
+-- budje_pishnahadi_hazinejari_show, which calriro reshapes by year at start.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_show] (@code_sal_gabl int, @code_sal_magabl int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
+-- The same for the council's (shora) budget form, with the year before @sal.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_showShora] (@code_sal_gabl int, @code_sal_magabl int, @sal int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
 -- ---------------------------------------------------------------------------------------------
 -- Views of the chart of accounts that the code reads but never creates.
 -- ---------------------------------------------------------------------------------------------
