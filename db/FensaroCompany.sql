@@ -5145,25 +5145,6 @@ CREATE TABLE [dbo].[chek_avaldore_show] (
 )
 GO
 
-CREATE TABLE [dbo].[code_hasabvabaste] (
-    [code_groh] int NULL,
-    [code_m] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [name_h] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [code_h] char(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [gofl] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[d_erja_name] (
     [code_erja] nvarchar(50) NULL,
     [mohlat_agdam] nvarchar(50) NULL,
@@ -5502,64 +5483,6 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
 )
 GO
 
-CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
-    [salmali] int NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_t2] int NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab_vabaste] (
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_zirgroh] int NULL,
-    [code_groh] int NULL,
-    [code_t2] int NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [code_a] char(10) NULL,
-    [salmali] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hv] nvarchar(50) NULL,
-    [name_hv] nvarchar(200) NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [name_zirgroh] nvarchar(200) NULL,
-    [code_h] char(20) NULL
-)
-GO
-
 CREATE TABLE [dbo].[shahr_maliat] (
     [name_ostan] nvarchar(200) NULL,
     [name_shahr] nvarchar(200) NULL
@@ -5608,16 +5531,6 @@ CREATE TABLE [dbo].[View_Khanevae_Adavat] (
     [CodeKhanevar] int NULL,
     [id] int NULL,
     [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar] (
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sarparast] int NULL,
     [CodeMelli] nvarchar(50) NULL,
     [Address] nvarchar(500) NULL
 )
@@ -6110,6 +6023,17 @@ FROM dbo.budje_pishnahadi_hazinejari AS b
         AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
 GO
 
+
+-- ---------------------------------------------------------------------------------------------
+-- Bravara: the household register view its other View_Khanevar* views and forms read.
+-- ---------------------------------------------------------------------------------------------
+-- Household members with their household's address (CodeKhanevar is the household's id).
+CREATE VIEW [dbo].[View_Khanevar] AS
+SELECT a.*, k.Address, k.Phone, k.Saken, k.Khiaban, k.Kuche, k.Pelak, k.CodePosti
+FROM dbo.Table_ER_Khanevar_Afrad AS a
+     LEFT OUTER JOIN dbo.Table_ER_Khanevar AS k ON k.id = a.CodeKhanevar AND k.code_dy = a.code_dy
+GO
+
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 
@@ -6151,6 +6075,18 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [pi_name_amaliat],
        CAST(NULL AS nvarchar(200)) AS [pi_name_vahed]
 FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
+GO
+
+CREATE VIEW [dbo].[code_hasabvabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       (SELECT TOP (1) x.[name_h] FROM dbo.[dasta_chek] AS x WHERE x.[code_h] = b.[code_h] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h]
+FROM dbo.[code_hasab] AS b
 GO
 
 CREATE VIEW [dbo].[d_bigani_name_varde] AS
@@ -6222,7 +6158,7 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -6230,7 +6166,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -6606,6 +6542,25 @@ GO
 CREATE VIEW [dbo].[sanad2show] AS
 SELECT b.*
 FROM dbo.[sanad2] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasab_tafrig_tafzel] AS
+SELECT b.*
+FROM dbo.[serch_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasab_vabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS nvarchar(50)) AS [code_hv],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS int) AS [code_zirgroh],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       CAST(NULL AS nvarchar(200)) AS [name_hv],
+       CAST(NULL AS nvarchar(200)) AS [name_zirgroh]
+FROM dbo.[serch_hasab] AS b
 GO
 
 CREATE VIEW [dbo].[shobe_show] AS

@@ -1427,41 +1427,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
 )
 GO
 
-CREATE TABLE [dbo].[chek_date_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_m] (
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_sh] (
-    [date_chek] nvarchar(10) NULL,
-    [salmali] int NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [Vazeyat] nvarchar(20) NULL
-)
-GO
-
 CREATE TABLE [dbo].[daftar_amval] (
     [sh_amval] numeric(18, 0) NULL,
     [salmali] int NULL,
@@ -1489,20 +1454,6 @@ CREATE TABLE [dbo].[daftar_amval] (
     [sh_soratjalase] nvarchar(50) NULL,
     [Mab] numeric(18, 0) NULL,
     [mojode] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftarrozname] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr3] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Expr2] nvarchar(50) NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sabt_gati] int NULL,
-    [code] numeric(18, 0) NULL
 )
 GO
 
@@ -1546,18 +1497,6 @@ CREATE TABLE [dbo].[mab_kardaks1] (
 )
 GO
 
-CREATE TABLE [dbo].[moro_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[moror_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[moshakhasat_b] (
     [name_b] nvarchar(200) NULL,
     [name_sh] nvarchar(200) NULL,
@@ -1566,46 +1505,6 @@ CREATE TABLE [dbo].[moshakhasat_b] (
     [code1] nvarchar(50) NULL,
     [code2] nvarchar(50) NULL,
     [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[rozname_moin] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr2] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_hasab] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[sanad_1] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[yaft_sanad_kol] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [mablag_bas] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [r] int NULL,
-    [Date] char(10) NULL,
-    [code_hasab] int NULL,
-    [name2] nvarchar(200) NULL,
-    [sharh_artical] nvarchar(500) NULL,
-    [code] numeric(18, 0) NULL,
-    [code2] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sh_atf] int NULL,
-    [noe_atf] nvarchar(50) NULL,
-    [sabt_gati] int NULL
 )
 GO
 
@@ -1643,5 +1542,60 @@ CREATE VIEW [dbo].[sh_amval] AS SELECT        code_a, code_g, code_k, code_g_k, 
 GO
 
 CREATE VIEW [dbo].[sh_amval_vahedha] AS SELECT        code_a, code_g, code_k, code_g_k, code_m_k, name2, sh_amval, 'g' AS noe, vahad, mab_v, date,salmali FROM            dbo.g_anbar WHERE        (noe = 'b') UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval_vahedha
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Views mivirel reads but never creates, written from its callers (accounting leftovers kept in
+-- this database: vouchers, receipts, payments, cheques; and the asset register).
+-- ---------------------------------------------------------------------------------------------
+
+-- Voucher lines with their header (Form_moro_asnad_a and the voucher search): code/name are the
+-- line's account, code2/name2 its subsidiary account.
+CREATE VIEW [dbo].[yaft_sanad_kol] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s1.noe, s1.Sabt AS sabt, s1.sabt_gati, s2.r,
+       s2.code_h AS code_hasab, s2.code_h AS code, s2.name_h_m AS name, s2.code_h_m AS code2, s2.name_h_m AS name2,
+       s2.sharh_articl AS sharh_artical, s2.mab_bad AS mablag_bad, s2.mab_bas AS mablag_bas, s2.sh_atf, s2.noe_atf
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
+GO
+
+-- Journal: one row per voucher with its debit and credit totals (Expr1, Expr2) and balance (Expr3).
+CREATE VIEW [dbo].[daftarrozname] AS
+SELECT s1.salmali, s1.code_s, s1.code_s AS code, s1.date_s AS [date], s1.sharh, s1.Sabt AS sabt, s1.sabt_gati,
+       (SELECT SUM(s2.mab_bad) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr1,
+       (SELECT SUM(s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr2,
+       (SELECT SUM(s2.mab_bad - s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr3
+FROM dbo.sanad1 AS s1
+GO
+
+-- Journal per account (debit Expr1, credit Expr2).
+CREATE VIEW [dbo].[rozname_moin] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s2.code_h AS code_hasab, SUM(s2.mab_bad) AS Expr1, SUM(s2.mab_bas) AS Expr2
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
+GROUP BY s1.salmali, s1.code_s, s1.date_s, s1.sharh, s2.code_h
+GO
+
+-- Debit total per voucher.
+CREATE VIEW [dbo].[sanad_1] AS
+SELECT salmali, code_s, SUM(mab_bad) AS mablag_bad FROM dbo.sanad2 GROUP BY salmali, code_s
+GO
+
+-- Received cheques (chek_kol_m) and issued cheques with their state (chek_kol_sh).
+CREATE VIEW [dbo].[chek_kol_m] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag FROM dbo.moror_dasta_chek
+GO
+CREATE VIEW [dbo].[chek_kol_sh] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag, vazeat AS vazeyat FROM dbo.moror_dasta_chek
+GO
+
+-- Numbers of receipts, payments and vouchers of each fiscal year (used to find the last dates).
+CREATE VIEW [dbo].[moror_daryaft] AS SELECT salmali, code_d FROM dbo.daryaft1
+GO
+CREATE VIEW [dbo].[moro_pardakht] AS SELECT salmali, code_p FROM dbo.pardakht1
+GO
+CREATE VIEW [dbo].[chek_date_daryaft] AS SELECT salmali, MAX(code_d) AS code_d FROM dbo.daryaft1 GROUP BY salmali
+GO
+CREATE VIEW [dbo].[chek_date_pardakht] AS SELECT salmali, MAX(code_p) AS code_p FROM dbo.pardakht1 GROUP BY salmali
+GO
+CREATE VIEW [dbo].[chek_date_sanad] AS SELECT salmali, MAX(code_s) AS code_s FROM dbo.sanad1 GROUP BY salmali
 GO
 
