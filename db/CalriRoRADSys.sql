@@ -175,10 +175,11 @@ CREATE TABLE [dbo].[User_set] (
     [malishardari] nvarchar(50) NULL,
     [hogog_dastmozd] nvarchar(50) NULL,
     [dabirkhane] nvarchar(50) NULL,
-    [code] numeric(18, 0) NULL,
+    [code] numeric(18, 0) NOT NULL,
     [modiriathasabdaridahyari] int NULL,
     [anbar] nvarchar(50) NULL,
-    [systemkh] nvarchar(50) NULL
+    [systemkh] nvarchar(50) NULL,
+    CONSTRAINT [PK_User_set] PRIMARY KEY ([code])
 )
 GO
 
@@ -194,18 +195,20 @@ CREATE TABLE [dbo].[User_Sys] (
 GO
 
 CREATE TABLE [dbo].[UserD] (
-    [code_a] char(10) NULL,
-    [id] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sath] nvarchar(50) NULL
+    [code_a] char(10) NOT NULL,
+    [id] int NOT NULL,
+    [code_sh] char(10) NOT NULL,
+    [code_b] char(10) NOT NULL,
+    [code_da] char(10) NOT NULL,
+    [code_dy] nvarchar(50) NOT NULL,
+    [Sath] nvarchar(50) NULL,
+    CONSTRAINT [PK_UserD_1] PRIMARY KEY ([id], [code_a], [code_sh], [code_b], [code_da], [code_dy])
 )
 GO
 
 CREATE TABLE [dbo].[vorod_tajmi] (
-    [code] numeric(18, 0) NULL
+    [code] numeric(18, 0) NOT NULL,
+    CONSTRAINT [PK_vorod_tajmi] PRIMARY KEY ([code])
 )
 GO
 

@@ -556,7 +556,7 @@ CREATE TABLE [dbo].[d_namevarde_d] (
 GO
 
 CREATE TABLE [dbo].[d_olgo_name] (
-    [code_kabar] numeric(18, 0) NULL
+    [code_kabar] numeric(18, 0) NOT NULL CONSTRAINT [DF_d_olgo_name_code_kabar] DEFAULT ((0))
 )
 GO
 

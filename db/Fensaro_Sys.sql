@@ -109,38 +109,43 @@ CREATE TABLE [dbo].[User_Sys] (
 GO
 
 CREATE TABLE [dbo].[UserD] (
-    [code_a] char(10) NULL,
-    [id] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sath] nvarchar(50) NULL
+    [code_a] char(10) NOT NULL,
+    [id] int NOT NULL,
+    [code_sh] char(10) NOT NULL,
+    [code_b] char(10) NOT NULL,
+    [code_da] char(10) NOT NULL,
+    [code_dy] nvarchar(50) NOT NULL,
+    [Sath] nvarchar(50) NULL,
+    CONSTRAINT [PK_UserD_1] PRIMARY KEY ([id], [code_a], [code_sh], [code_b], [code_da], [code_dy])
 )
 GO
 
 CREATE TABLE [dbo].[vorod_dabirkhane] (
     [code_p] nvarchar(20) NULL,
-    [code] numeric(18, 0) NULL,
+    [code] numeric(18, 0) NOT NULL,
     [Pas] nvarchar(50) NULL,
-    [j_payesazman] nvarchar(50) NULL
+    [j_payesazman] nvarchar(50) NULL,
+    CONSTRAINT [PK_vorod_dabirkhane] PRIMARY KEY ([code])
 )
 GO
 
 CREATE TABLE [dbo].[Vorod_dehyari] (
-    [code] numeric(18, 0) NULL,
-    [ramze] nvarchar(50) NULL
+    [code] numeric(18, 0) NOT NULL,
+    [ramze] nvarchar(50) NULL,
+    CONSTRAINT [PK_Vorod_dehyari] PRIMARY KEY ([code])
 )
 GO
 
 CREATE TABLE [dbo].[vorod_payroll] (
     [Pas] nvarchar(50) NULL,
-    [code] numeric(18, 0) NULL
+    [code] numeric(18, 0) NOT NULL,
+    CONSTRAINT [PK_vorod_payroll] PRIMARY KEY ([code])
 )
 GO
 
 CREATE TABLE [dbo].[vorod_tajmi] (
-    [code] numeric(18, 0) NULL
+    [code] numeric(18, 0) NOT NULL,
+    CONSTRAINT [PK_vorod_tajmi] PRIMARY KEY ([code])
 )
 GO
 
@@ -195,7 +200,8 @@ CREATE TABLE [dbo].[Vorod_mali] (
     [a41] bit NOT NULL DEFAULT ((0)),
     [a42] bit NOT NULL DEFAULT ((0)),
     [NomayeshFish] int NOT NULL DEFAULT ((0)),
-    [fish] bit NOT NULL DEFAULT ((0))
+    [fish] bit NOT NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Vorod_mali] PRIMARY KEY ([code])
 )
 GO
 
@@ -213,7 +219,8 @@ CREATE TABLE [dbo].[User_set] (
     [dabirkhane] bit NOT NULL DEFAULT ((0)),
     [anbar] bit NOT NULL DEFAULT ((0)),
     [systemkh] bit NOT NULL DEFAULT ((0)),
-    [modiriathasabdaridahyari] int NOT NULL DEFAULT ((0))
+    [modiriathasabdaridahyari] int NOT NULL DEFAULT ((0)),
+    CONSTRAINT [PK_User_set] PRIMARY KEY ([code])
 )
 GO
 
@@ -224,7 +231,8 @@ CREATE TABLE [dbo].[VorodAll] (
     [Sys] [nvarchar](50) NOT NULL,
     [Menu] [nvarchar](100) NOT NULL,
     [ZirMenu] [nvarchar](100) NOT NULL,
-    [Noe] [nvarchar](50) NOT NULL
+    [Noe] [nvarchar](50) NOT NULL,
+    CONSTRAINT [PK_VorodAll] PRIMARY KEY ([IdKarbar], [Sys], [Menu], [ZirMenu], [Noe])
 )
 GO
 

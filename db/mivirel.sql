@@ -424,8 +424,8 @@ CREATE TABLE [dbo].[date] (
 GO
 
 CREATE TABLE [dbo].[entagal_amval1] (
-    [salmali] int NULL,
-    [id] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
     [Date] char(10) NULL,
     [CodeKMabda] nvarchar(50) NULL,
     [CodeMMabda] nvarchar(50) NULL,
@@ -433,17 +433,19 @@ CREATE TABLE [dbo].[entagal_amval1] (
     [CodeMMagsad] nvarchar(50) NULL,
     [sharh] nvarchar(500) NULL,
     [falag] char(1) NULL,
-    [Sabt] bit NULL DEFAULT ((0))
+    [Sabt] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval1] PRIMARY KEY ([salmali], [id])
 )
 GO
 
 CREATE TABLE [dbo].[entagal_amval2] (
-    [salmali] int NULL,
-    [id] int NULL,
-    [r] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
+    [r] int NOT NULL,
     [CodeKTahvilgirande] int NULL DEFAULT ((0)),
     [CodeMTahvilgirande] int NULL DEFAULT ((0)),
-    [IdAmval] int NULL DEFAULT ((0))
+    [IdAmval] int NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval2] PRIMARY KEY ([salmali], [id], [r])
 )
 GO
 
@@ -658,13 +660,14 @@ CREATE TABLE [dbo].[falag_form] (
 GO
 
 CREATE TABLE [dbo].[forosh_amval] (
-    [code_f] int NULL,
-    [salmali] int NULL,
+    [code_f] int NOT NULL,
+    [salmali] int NOT NULL,
     [date_f] nvarchar(10) NULL,
     [sh_amval] numeric(12, 0) NULL,
     [Mab] numeric(18, 0) NULL,
     [sh_soratjalase] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL
+    [sharh] nvarchar(500) NULL,
+    CONSTRAINT [PK_forosh_amval] PRIMARY KEY ([code_f], [salmali])
 )
 GO
 
