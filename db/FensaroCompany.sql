@@ -2316,7 +2316,7 @@ CREATE TABLE [dbo].[p_ep_Bank] (
     [Pasandaz] nvarchar(50) NULL,
     [NoeHesab] nvarchar(50) NULL,
     [ShSheba] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -2374,7 +2374,7 @@ CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3796,7 +3796,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -4219,7 +4219,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -4297,7 +4297,7 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [mv2] int NULL,
     [mv3] int NULL,
     [IdSanad] int NULL DEFAULT ((0)),
-    [id] nvarchar(50) NULL,
+    [id] nvarchar(50) IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0))
@@ -4593,7 +4593,7 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,

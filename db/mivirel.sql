@@ -1170,7 +1170,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1340,7 +1340,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
