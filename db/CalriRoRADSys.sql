@@ -166,19 +166,19 @@ CREATE TABLE [dbo].[shercat] (
 GO
 
 CREATE TABLE [dbo].[User_set] (
-    [shercat] nvarchar(50) NULL,
-    [poshtiban] nvarchar(50) NULL,
-    [bazyabi] nvarchar(50) NULL,
-    [goflshabakae] nvarchar(50) NULL,
-    [karbaran] nvarchar(50) NULL,
-    [tagirramz] nvarchar(50) NULL,
-    [malishardari] nvarchar(50) NULL,
-    [hogog_dastmozd] nvarchar(50) NULL,
-    [dabirkhane] nvarchar(50) NULL,
+    [shercat] bit NULL,
+    [poshtiban] bit NULL,
+    [bazyabi] bit NULL,
+    [goflshabakae] bit NULL,
+    [karbaran] bit NULL,
+    [tagirramz] bit NULL,
+    [malishardari] bit NULL,
+    [hogog_dastmozd] bit NULL,
+    [dabirkhane] bit NULL,
     [code] numeric(18, 0) NOT NULL,
     [modiriathasabdaridahyari] int NULL,
-    [anbar] nvarchar(50) NULL,
-    [systemkh] nvarchar(50) NULL,
+    [anbar] bit NULL,
+    [systemkh] bit NULL,
     CONSTRAINT [PK_User_set] PRIMARY KEY ([code])
 )
 GO
@@ -212,6 +212,16 @@ CREATE TABLE [dbo].[vorod_tajmi] (
 )
 GO
 
+-- Hand-written part of CalriRoRADSys.
+
+-- Seed: one user who can sign in to SelbeTo (code 1, password "1"; ramze is the password as the
+-- suite's text cipher writes it with SelbeTo's key text, Triple DES keyed by MD5 of the key, ECB,
+-- Base64, as in 009's Encrypt), with every User_set right. No company, licence or product rows.
+INSERT INTO [dbo].[User_Sys] ([code], [name], [ramze]) VALUES (1, N'مدیر سیستم', N'fDVb2zurnAU=')
+GO
+INSERT INTO [dbo].[User_set] ([code], [shercat], [poshtiban], [bazyabi], [goflshabakae], [karbaran], [tagirramz],
+    [malishardari], [hogog_dastmozd], [dabirkhane]) VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
+GO
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 

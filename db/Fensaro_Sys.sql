@@ -129,23 +129,10 @@ CREATE TABLE [dbo].[vorod_dabirkhane] (
 )
 GO
 
-CREATE TABLE [dbo].[Vorod_dehyari] (
-    [code] numeric(18, 0) NOT NULL,
-    [ramze] nvarchar(50) NULL,
-    CONSTRAINT [PK_Vorod_dehyari] PRIMARY KEY ([code])
-)
-GO
-
 CREATE TABLE [dbo].[vorod_payroll] (
     [Pas] nvarchar(50) NULL,
     [code] numeric(18, 0) NOT NULL,
     CONSTRAINT [PK_vorod_payroll] PRIMARY KEY ([code])
-)
-GO
-
-CREATE TABLE [dbo].[vorod_tajmi] (
-    [code] numeric(18, 0) NOT NULL,
-    CONSTRAINT [PK_vorod_tajmi] PRIMARY KEY ([code])
 )
 GO
 
@@ -202,6 +189,70 @@ CREATE TABLE [dbo].[Vorod_mali] (
     [NomayeshFish] int NOT NULL DEFAULT ((0)),
     [fish] bit NOT NULL DEFAULT ((0)),
     CONSTRAINT [PK_Vorod_mali] PRIMARY KEY ([code])
+)
+GO
+
+-- calriro's village-module rights (Form_Main_mali_a1.12.vb reads columns 3 to 44 by position as
+-- booleans, like Vorod_mali).
+CREATE TABLE [dbo].[Vorod_dehyari] (
+    [code] numeric(18, 0) NOT NULL,
+    [name] nvarchar(200) NULL,
+    [ramze] nvarchar(200) NULL,
+    [a1] bit NOT NULL DEFAULT ((0)),
+    [a2] bit NOT NULL DEFAULT ((0)),
+    [a3] bit NOT NULL DEFAULT ((0)),
+    [a4] bit NOT NULL DEFAULT ((0)),
+    [a5] bit NOT NULL DEFAULT ((0)),
+    [a6] bit NOT NULL DEFAULT ((0)),
+    [a7] bit NOT NULL DEFAULT ((0)),
+    [a8] bit NOT NULL DEFAULT ((0)),
+    [a9] bit NOT NULL DEFAULT ((0)),
+    [a10] bit NOT NULL DEFAULT ((0)),
+    [a11] bit NOT NULL DEFAULT ((0)),
+    [a12] bit NOT NULL DEFAULT ((0)),
+    [a13] bit NOT NULL DEFAULT ((0)),
+    [a14] bit NOT NULL DEFAULT ((0)),
+    [a15] bit NOT NULL DEFAULT ((0)),
+    [a16] bit NOT NULL DEFAULT ((0)),
+    [a17] bit NOT NULL DEFAULT ((0)),
+    [a18] bit NOT NULL DEFAULT ((0)),
+    [a19] bit NOT NULL DEFAULT ((0)),
+    [a20] bit NOT NULL DEFAULT ((0)),
+    [a21] bit NOT NULL DEFAULT ((0)),
+    [a22] bit NOT NULL DEFAULT ((0)),
+    [a23] bit NOT NULL DEFAULT ((0)),
+    [a24] bit NOT NULL DEFAULT ((0)),
+    [a25] bit NOT NULL DEFAULT ((0)),
+    [a26] bit NOT NULL DEFAULT ((0)),
+    [a27] bit NOT NULL DEFAULT ((0)),
+    [a28] bit NOT NULL DEFAULT ((0)),
+    [a29] bit NOT NULL DEFAULT ((0)),
+    [a30] bit NOT NULL DEFAULT ((0)),
+    [a31] bit NOT NULL DEFAULT ((0)),
+    [a32] bit NOT NULL DEFAULT ((0)),
+    [a33] bit NOT NULL DEFAULT ((0)),
+    [a34] bit NOT NULL DEFAULT ((0)),
+    [a35] bit NOT NULL DEFAULT ((0)),
+    [a36] bit NOT NULL DEFAULT ((0)),
+    [a37] bit NOT NULL DEFAULT ((0)),
+    [a38] bit NOT NULL DEFAULT ((0)),
+    [a39] bit NOT NULL DEFAULT ((0)),
+    [a40] bit NOT NULL DEFAULT ((0)),
+    [a41] bit NOT NULL DEFAULT ((0)),
+    [a42] bit NOT NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Vorod_dehyari] PRIMARY KEY ([code])
+)
+GO
+
+-- SelbeTo's rights (Frm_main.3.vb reads columns 3 to 5 by position as booleans).
+CREATE TABLE [dbo].[vorod_tajmi] (
+    [code] numeric(18, 0) NOT NULL,
+    [name] nvarchar(200) NULL,
+    [ramze] nvarchar(200) NULL,
+    [a1] bit NOT NULL DEFAULT ((0)),
+    [a2] bit NOT NULL DEFAULT ((0)),
+    [a3] bit NOT NULL DEFAULT ((0)),
+    CONSTRAINT [PK_vorod_tajmi] PRIMARY KEY ([code])
 )
 GO
 
