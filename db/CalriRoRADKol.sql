@@ -4,16 +4,30 @@
 
 CREATE TABLE [dbo].[AllDeh] (
     [IdKashvar] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
+    [IdOstan] int NULL,
+    [IdShahrstan] int NULL,
+    [IdBakhsh] int NULL,
+    [IdDehstan] int NULL,
     [Ostan] nvarchar(50) NULL,
     [Shahrstan] nvarchar(50) NULL,
     [Bakhsh] nvarchar(50) NULL,
     [Dehestan] nvarchar(50) NULL,
     [Abadi] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL
+    [id] int NULL,
+    [CodeDy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [adress] nvarchar(500) NULL,
+    [arm] image NULL,
+    [codeing_p] bit NULL,
+    [Sabt] bit NULL
 )
 GO
 
@@ -404,6 +418,21 @@ CREATE TABLE [dbo].[dasta_chek] (
     [code_d] int NULL DEFAULT ((0)),
     [name_d] nvarchar(200) NULL,
     [PishnahadChek] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[DehAllE] (
+    [IdKashvar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [name_a] nvarchar(200) NULL,
+    [name_sh] nvarchar(200) NULL,
+    [name_b] nvarchar(200) NULL,
+    [name_da] nvarchar(200) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -1291,7 +1320,8 @@ GO
 
 -- Voucher lines with their header (SelbeTo's consolidated reports).
 CREATE VIEW [dbo].[sanad] AS
-SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
+SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
+       s1.ekhtalaf, s1.code_sal, s2.code_mh, s2.code_h_m, s2.name_h_m, s2.sh_atf, s2.noe_atf, s2.shomare, s2.chek, s2.sh_fish, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
        s2.code_t2, s2.code_goroh, s2.code_zirgoroh, s2.sharh_articl, s2.mab_bad, s2.mab_bas, s1.code_a, s1.code_sh, s1.code_b, s1.code_da, s1.code_dy
 FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s AND s2.code_a = s1.code_a AND s2.code_sh = s1.code_sh AND s2.code_b = s1.code_b AND s2.code_da = s1.code_da AND s2.code_dy = s1.code_dy
 GO
