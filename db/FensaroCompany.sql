@@ -556,7 +556,7 @@ CREATE TABLE [dbo].[d_namevarde_d] (
 GO
 
 CREATE TABLE [dbo].[d_olgo_name] (
-    [code_kabar] numeric(18, 0) NULL
+    [code_kabar] numeric(18, 0) NOT NULL CONSTRAINT [DF_d_olgo_name_code_kabar] DEFAULT ((0))
 )
 GO
 
@@ -860,8 +860,8 @@ CREATE TABLE [dbo].[daryaft_daramad] (
     [code_m_daramad] int NULL,
     [code_t_daramad] int NULL,
     [code_t2_daramad] int NULL,
-    [salmali] int NULL,
     [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
     [code_gv_daramad] int NULL DEFAULT ((0)),
     [code_zv_daramad] int NULL DEFAULT ((0)),
     [code_a] char(10) NULL,
@@ -1728,9 +1728,9 @@ CREATE TABLE [dbo].[p_av_kosorat_khososiat] (
     [Sabt] bit NULL,
     [geyre_faal] bit NULL,
     [sal_etabar] int NULL,
+    [mah_etabar] int NULL,
     [moavage_sale_jari] int NULL,
     [moavage_na_pazir] int NULL,
-    [mah_etabar] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -1898,13 +1898,13 @@ CREATE TABLE [dbo].[p_av_moarefi_taahodat] (
     [parameter] nvarchar(50) NULL,
     [sort] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -2066,9 +2066,9 @@ CREATE TABLE [dbo].[p_av_taahodat_khososiat] (
     [Sabt] bit NULL,
     [geyre_faal] bit NULL,
     [sal_etabar] int NULL,
+    [mah_etabar] int NULL,
     [moavage_sale_jari] int NULL,
     [moavage_na_pazir] int NULL,
-    [mah_etabar] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -2316,7 +2316,7 @@ CREATE TABLE [dbo].[p_ep_Bank] (
     [Pasandaz] nvarchar(50) NULL,
     [NoeHesab] nvarchar(50) NULL,
     [ShSheba] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -2374,7 +2374,7 @@ CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3034,13 +3034,13 @@ CREATE TABLE [dbo].[p_kosorat_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3255,13 +3255,13 @@ CREATE TABLE [dbo].[p_mazaya_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3526,13 +3526,13 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3558,12 +3558,12 @@ CREATE TABLE [dbo].[p_tagvim_datagrid] (
 GO
 
 CREATE TABLE [dbo].[p_tagvim_rooz] (
-    [date_rooz] nvarchar(10) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [name_tatili] nvarchar(200) NULL,
     [salmali] int NULL,
+    [code_estekhdam] nvarchar(50) NULL,
     [mah] int NULL,
+    [date_rooz] nvarchar(10) NULL,
     [rooz] nvarchar(50) NULL,
+    [name_tatili] nvarchar(200) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -3686,7 +3686,10 @@ CREATE TABLE [dbo].[pardakht2] (
     [salmali] int NULL,
     [code_d] int NULL DEFAULT ((0)),
     [r] int NULL,
-    [shomare_parvand] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
     [code_g_h_a] int NULL DEFAULT ((0)),
     [code_k_h_a] nvarchar(50) NULL,
     [code_m_h_a] nvarchar(50) NULL,
@@ -3701,27 +3704,7 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_t2_t_a] nvarchar(50) NULL,
     [code_gv_t_a] nvarchar(50) NULL,
     [code_zv_t_a] nvarchar(50) NULL,
-    [code_m1_t_a] nvarchar(50) NULL,
-    [code_m2_t_a] nvarchar(50) NULL,
-    [code_m3_t_a] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [noe] smallint NULL DEFAULT ((0)),
-    [vaziat] nvarchar(50) NULL,
-    [vaziat_farsi] nvarchar(50) NULL,
-    [code_bank_shobe] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_bank] nvarchar(50) NULL,
-    [name_bank] nvarchar(200) NULL,
-    [code_chek] nvarchar(50) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
-    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [shomare_parvand] nvarchar(50) NULL,
     [noe_chek] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
     [flag] bit NULL DEFAULT ((0)),
@@ -3730,22 +3713,39 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_m_bank] nvarchar(50) NULL,
     [code_t_bank] nvarchar(50) NULL,
     [code_t2_bank] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
     [salmali_aval] nvarchar(50) NULL,
     [saheb_chek] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
     [IdNagde] int NULL DEFAULT ((0)),
     [date_daryaft] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
     [SharhChek] nvarchar(500) NULL,
     [m1] int NULL DEFAULT ((0)),
     [m2] int NULL DEFAULT ((0)),
     [m3] int NULL DEFAULT ((0)),
+    [code_bank_shobe] nvarchar(50) NULL,
     [code_m1_h_a] nvarchar(50) NULL,
     [code_m2_h_a] nvarchar(50) NULL,
     [code_m3_h_a] nvarchar(50) NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
+    [code_m1_t_a] nvarchar(50) NULL,
+    [code_m2_t_a] nvarchar(50) NULL,
+    [code_m3_t_a] nvarchar(50) NULL,
     [darvach] nvarchar(150) NULL,
     [vaziatghabl] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [mab_chek] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
@@ -3796,7 +3796,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3807,13 +3807,13 @@ CREATE TABLE [dbo].[pardakht_daramad] (
     [code_m_daramad] nvarchar(50) NULL,
     [code_t_daramad] nvarchar(50) NULL,
     [code_t2_daramad] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
     [code_gv_daramad] int NULL,
     [code_zv_daramad] int NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [mablag_chek] numeric(15, 0) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -4146,20 +4146,20 @@ CREATE TABLE [dbo].[Sanad2Del] (
 GO
 
 CREATE TABLE [dbo].[Sanad2Delmarkazhazine] (
-    [code_s] int NULL,
     [salmali] int NULL,
-    [code_goroh] int NULL,
-    [code_zirgoroh] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [Mab] numeric(18, 0) NULL,
+    [code_s] int NULL,
     [r] int NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
-    [code_b] char(10) NULL
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_goroh] int NULL,
+    [code_zirgoroh] int NULL,
+    [Mab] numeric(18, 0) NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL
 )
 GO
 
@@ -4178,6 +4178,20 @@ CREATE TABLE [dbo].[sanad2markazhazine] (
     [code_m1] int NULL,
     [code_m2] int NULL,
     [code_m3] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[SanadDeleteSazman] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Code_SSazman] nvarchar(50) NULL,
+    [Code_sAsli] nvarchar(50) NULL,
+    [EditeSanad] nvarchar(50) NULL
 )
 GO
 
@@ -4219,7 +4233,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -4297,7 +4311,7 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [mv2] int NULL,
     [mv3] int NULL,
     [IdSanad] int NULL DEFAULT ((0)),
-    [id] nvarchar(50) NULL,
+    [id] nvarchar(50) IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0))
@@ -4593,7 +4607,7 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,
@@ -4619,12 +4633,16 @@ CREATE TABLE [dbo].[Table_AR_ZirBlok] (
 GO
 
 CREATE TABLE [dbo].[Table_Avarez_AmelName] (
-    [CodeForm] nvarchar(50) NULL
+    [id] int NULL,
+    [CodeForm] nvarchar(50) NULL,
+    [AmelName] nvarchar(200) NULL,
+    [ParameterName] nvarchar(200) NULL
 )
 GO
 
 CREATE TABLE [dbo].[Table_Avarez_FormName] (
-    [id] int NULL
+    [id] int NULL,
+    [NameForm] nvarchar(200) NULL
 )
 GO
 
@@ -4884,29 +4902,26 @@ GO
 
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [d_s_kh] nvarchar(50) NULL,
     [ramze] nvarchar(50) NULL,
-    [sal] int NULL,
+    [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [flag] bit NULL,
-    [kala] bit NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
     [shercat] nvarchar(50) NULL,
     [sal_mali] nvarchar(50) NULL,
     [anbar] nvarchar(50) NULL,
     [vahed] nvarchar(50) NULL,
+    [kala] bit NULL,
     [hasab] nvarchar(50) NULL,
     [tarif_karbar] nvarchar(50) NULL,
     [takhir_ramz] nvarchar(50) NULL,
+    [tahia_poshtiban] nvarchar(50) NULL,
+    [bazyabi_poshtiban] nvarchar(50) NULL,
     [bazkardan_gofl] nvarchar(50) NULL,
     [gabz_riali] nvarchar(50) NULL,
     [havale_riali] nvarchar(50) NULL,
     [entagal_anbar] nvarchar(50) NULL,
     [gabz_amval] nvarchar(50) NULL,
+    [havale_amval] nvarchar(50) NULL,
+    [forosh_amval] nvarchar(50) NULL,
     [mojode_aval] nvarchar(50) NULL,
     [kardaks] nvarchar(50) NULL,
     [gozaresh_anbardari] nvarchar(50) NULL,
@@ -4915,9 +4930,12 @@ CREATE TABLE [dbo].[vorod] (
     [mojode_a_d_a] nvarchar(50) NULL,
     [mojode_a_d_a_v] nvarchar(50) NULL,
     [entagalamval] nvarchar(50) NULL,
+    [flag] bit NULL,
     [DarkhastKar] nvarchar(50) NULL,
     [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL
+    [DarkhastKala] nvarchar(50) NULL,
+    [d_s_kh] nvarchar(50) NULL,
+    [sal] int NULL DEFAULT ((0))
 )
 GO
 
@@ -5142,25 +5160,6 @@ CREATE TABLE [dbo].[chek_avaldore_show] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[code_hasabvabaste] (
-    [code_groh] int NULL,
-    [code_m] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [name_h] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [code_h] char(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [gofl] int NULL
 )
 GO
 
@@ -5502,64 +5501,6 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
 )
 GO
 
-CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
-    [salmali] int NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_t2] int NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab_vabaste] (
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_zirgroh] int NULL,
-    [code_groh] int NULL,
-    [code_t2] int NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [code_a] char(10) NULL,
-    [salmali] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hv] nvarchar(50) NULL,
-    [name_hv] nvarchar(200) NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [name_zirgroh] nvarchar(200) NULL,
-    [code_h] char(20) NULL
-)
-GO
-
 CREATE TABLE [dbo].[shahr_maliat] (
     [name_ostan] nvarchar(200) NULL,
     [name_shahr] nvarchar(200) NULL
@@ -5608,16 +5549,6 @@ CREATE TABLE [dbo].[View_Khanevae_Adavat] (
     [CodeKhanevar] int NULL,
     [id] int NULL,
     [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[View_Khanevar] (
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sarparast] int NULL,
     [CodeMelli] nvarchar(50) NULL,
     [Address] nvarchar(500) NULL
 )
@@ -5977,6 +5908,65 @@ FROM dbo.code_hasab AS c
 WHERE c.salmali = @salmali)
 GO
 
+-- Leave taken from @shoro to @payan in fiscal year @code_salmali by staff of employment type
+-- @code_estekhdam (DateFunction sums Qi, the days of each permit, per person and leave type);
+-- a permit reaches its person through the decree it was issued under (sh_hokm).
+CREATE FUNCTION [dbo].[For_morakhasi_rafte_jadid] (@shoro char(10), @payan char(10), @code_salmali int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT h.code_p, m.code_morakhasi, m.jam_rooz AS Qi, m.start_date, m.end_date, m.shomare, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_av_morakhasi_mojavez AS m
+     INNER JOIN dbo.p_Ev_Ahkam_Moshakhasat AS h ON h.sh_hokm = m.sh_hokm AND h.code_a = m.code_a AND h.code_sh = m.code_sh AND h.code_b = m.code_b AND h.code_da = m.code_da AND h.code_dy = m.code_dy
+WHERE m.salmali = @code_salmali AND m.start_date >= @shoro AND m.start_date <= @payan
+  AND h.code_estakhdam = @code_estekhdam AND ISNULL(m.flag, 0) = 0)
+GO
+
+-- Leave balances of fiscal year @salmali for the carry-over grid (D_Frm_Av_Morakhasi_Entegal binds
+-- code_p, name_p, name_karkard, mande_rooz/saat/dagige, code_morakhasi) of staff of employment type
+-- @code_estekhdam in service on @tarikh.
+CREATE FUNCTION [dbo].[morakhasi_entegal_dg_show] (@tarikh char(10), @salmali int, @sal int, @mah int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT p.code_p, p.name_p + N' ' + p.family_p AS name_p, m.name_karkard, CAST(a.rooz AS int) AS mande_rooz,
+       CAST(a.saat AS int) AS mande_saat, CAST(a.dagige AS int) AS mande_dagige, m.code_morakhasi, a.code_a, a.code_sh, a.code_b, a.code_da, a.code_dy
+FROM dbo.p_av_morakhasie_avale_dore AS a
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
+WHERE a.salmali = @salmali
+  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikh, @tarikh) AS t
+        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy))
+GO
+
+-- Leave types with the settings in force in month @sal/@mah (F1_Frm_morakhasiha's pickers).
+CREATE FUNCTION [dbo].[morakhasie_motabar_avaldore] (@sal int, @mah int) RETURNS table AS RETURN (
+SELECT m.name_karkard, m.noe_morakhasi, CAST(NULL AS nvarchar(50)) AS mabna, m.megyas, m.code_morakhasi, k.code_khososiat,
+       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
+       m.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_morakhasi_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = k.code_morakhasi AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
+        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
+GO
+
+-- Current-expense budget of the budget forms (Form_Budget_Pishnahadi_Hazine_Jari99): the rows of
+-- budje_pishnahadi_hazinejari_show, which calriro reshapes by year at start.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_show] (@code_sal_gabl int, @code_sal_magabl int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
+-- The same for the council's (shora) budget form, with the year before @sal.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_showShora] (@code_sal_gabl int, @code_sal_magabl int, @sal int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
 -- ---------------------------------------------------------------------------------------------
 -- Views of the chart of accounts that the code reads but never creates.
 -- ---------------------------------------------------------------------------------------------
@@ -6051,6 +6041,17 @@ FROM dbo.budje_pishnahadi_hazinejari AS b
         AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
 GO
 
+
+-- ---------------------------------------------------------------------------------------------
+-- Bravara: the household register view its other View_Khanevar* views and forms read.
+-- ---------------------------------------------------------------------------------------------
+-- Household members with their household's address (CodeKhanevar is the household's id).
+CREATE VIEW [dbo].[View_Khanevar] AS
+SELECT a.*, k.Address, k.Phone, k.Saken, k.Khiaban, k.Kuche, k.Pelak, k.CodePosti
+FROM dbo.Table_ER_Khanevar_Afrad AS a
+     LEFT OUTER JOIN dbo.Table_ER_Khanevar AS k ON k.id = a.CodeKhanevar AND k.code_dy = a.code_dy
+GO
+
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 
@@ -6092,6 +6093,18 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [pi_name_amaliat],
        CAST(NULL AS nvarchar(200)) AS [pi_name_vahed]
 FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
+GO
+
+CREATE VIEW [dbo].[code_hasabvabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       (SELECT TOP (1) x.[name_h] FROM dbo.[dasta_chek] AS x WHERE x.[code_h] = b.[code_h] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h]
+FROM dbo.[code_hasab] AS b
 GO
 
 CREATE VIEW [dbo].[d_bigani_name_varde] AS
@@ -6163,7 +6176,7 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -6171,7 +6184,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -6547,6 +6560,25 @@ GO
 CREATE VIEW [dbo].[sanad2show] AS
 SELECT b.*
 FROM dbo.[sanad2] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasab_tafrig_tafzel] AS
+SELECT b.*
+FROM dbo.[serch_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasab_vabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS nvarchar(50)) AS [code_hv],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS int) AS [code_zirgroh],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       CAST(NULL AS nvarchar(200)) AS [name_hv],
+       CAST(NULL AS nvarchar(200)) AS [name_zirgroh]
+FROM dbo.[serch_hasab] AS b
 GO
 
 CREATE VIEW [dbo].[shobe_show] AS
