@@ -305,7 +305,11 @@ public sealed partial class Engine : IDisposable
         if (catalogCache.TryGetValue(key, out var hit) && hit.ver == Srv.SchemaVersion && obj.Name is not ("databases" or "sysdatabases" or "master_files" or "sysaltfiles"))
         { cols = hit.cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList(); return hit.sql; }
         int ver = Srv.SchemaVersion;
-        var sql = BuildCatalogView(obj, out cols);
+        var savedCtes = ctes; var savedCteCols = cteCols;
+        ctes = new(); cteCols = new(StringComparer.OrdinalIgnoreCase);
+        string sql;
+        try { sql = BuildCatalogView(obj, out cols); }
+        finally { ctes = savedCtes; cteCols = savedCteCols; }
         catalogCache[key] = (ver, sql, cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList());
         return sql;
     }

@@ -74,6 +74,7 @@ public sealed partial class Engine
     SqliteCommand Cmd(string sql)
     {
         var c = Conn.CreateCommand();
+        if (ctes.Count > 0) sql = "WITH " + string.Join(", ", ctes.Select(x => $"{Q(x.name)} AS ({x.sql})")) + " " + sql;
         c.CommandText = sql;
         foreach (var v in UsedVars)
             if (Vars.TryGetValue(v, out var var)) c.Parameters.AddWithValue(ParamName(v), var.Value ?? DBNull.Value);
@@ -157,7 +158,7 @@ public sealed partial class Engine
     // ------------------------------------------------------------ statements
     void RunStatement(TSqlStatement st)
     {
-        UsedVars.Clear();
+        UsedVars.Clear(); ctes.Clear(); cteCols.Clear();
         LastAssignments = null;
         if (Srv.Verbose) Console.Error.WriteLine($"[{Spid}] {st.GetType().Name}: {Frag(st).Replace('\n', ' ')}");
         if (FmtOnly && st is InsertStatement or UpdateStatement or DeleteStatement or CreateTableStatement or DropTableStatement or AlterTableStatement) { Done(0xC1, 0, false); return; }

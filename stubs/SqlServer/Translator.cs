@@ -24,6 +24,8 @@ public sealed partial class Engine
     // the database whose unqualified names are being resolved (changes inside a view of another db)
     string ctxDb;
     public HashSet<string> UsedVars = new(StringComparer.OrdinalIgnoreCase);
+    List<(string name, string sql)> ctes = new();
+    Dictionary<string, List<Column>> cteCols = new(StringComparer.OrdinalIgnoreCase);
 
     // ------------------------------------------------------------ queries
     public string TQuery(QueryExpression q, Scope parent, out List<Column> cols)
@@ -192,9 +194,17 @@ public sealed partial class Engine
                             return $"{obj.Schema}.{Q(obj.Table.Name)} AS {Q(alias)}";
                         case ObjKind.View:
                             {
-                                var sql = ExpandView(obj, out var cols);
+                                // each view becomes one WITH entry of the statement, so a view used in several
+                                // places (correlated subqueries too) is computed once
+                                var key = ("__v_" + (obj.Db ?? Db) + "_" + obj.Name).ToLowerInvariant();
+                                if (!cteCols.TryGetValue(key, out var cols))
+                                {
+                                    var sql = ExpandView(obj, out cols);
+                                    ctes.Add((key, sql)); cteCols[key] = cols;
+                                }
+                                cols = cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList();
                                 scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? obj.Name : null, BaseName = obj.Name, Cols = cols });
-                                return $"({sql}) AS {Q(alias)}";
+                                return $"{Q(key)} AS {Q(alias)}";
                             }
                         case ObjKind.Catalog:
                             {
