@@ -50,8 +50,12 @@ public static class Program
     {
         while (true)
         {
-            var c = l.AcceptTcpClient();
-            new Thread(() => new Session(srv, c).Run()) { IsBackground = true }.Start();
+            try
+            {
+                var c = l.AcceptTcpClient();
+                new Thread(() => new Session(srv, c).Run()) { IsBackground = true }.Start();
+            }
+            catch (Exception ex) { Console.Error.WriteLine("accept: " + ex.Message); Thread.Sleep(100); }
         }
     }
 
