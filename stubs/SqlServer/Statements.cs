@@ -158,7 +158,8 @@ public sealed partial class Engine
     // ------------------------------------------------------------ statements
     void RunStatement(TSqlStatement st)
     {
-        UsedVars.Clear(); ctes.Clear(); cteCols.Clear();
+        UsedVars.Clear(); ctes.Clear(); cteCols.Clear(); localCtes.Clear();
+        if (st is StatementWithCtesAndXmlNamespaces sw) DeclareCtes(sw.WithCtesAndXmlNamespaces);
         LastAssignments = null;
         if (Srv.Verbose) Console.Error.WriteLine($"[{Spid}] {st.GetType().Name}: {Frag(st).Replace('\n', ' ')}");
         if (FmtOnly && st is InsertStatement or UpdateStatement or DeleteStatement or CreateTableStatement or DropTableStatement or AlterTableStatement) { Done(0xC1, 0, false); return; }

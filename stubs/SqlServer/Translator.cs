@@ -25,6 +25,27 @@ public sealed partial class Engine
     string ctxDb;
     public HashSet<string> UsedVars = new(StringComparer.OrdinalIgnoreCase);
     List<(string name, string sql)> ctes = new();
+    readonly Dictionary<string, (string key, List<Column> cols)> localCtes = new(StringComparer.OrdinalIgnoreCase);
+
+    /// <summary>WITH name AS (query) before a statement: each becomes a WITH entry of the SQLite statement.</summary>
+    void DeclareCtes(WithCtesAndXmlNamespaces w)
+    {
+        if (w?.CommonTableExpressions == null) return;
+        foreach (var cte in w.CommonTableExpressions)
+        {
+            var name = cte.ExpressionName.Value;
+            var sql = TQuery(cte.QueryExpression, null, out var cols);
+            if (cte.Columns?.Count > 0)
+            {
+                var names = cte.Columns.Select(c => c.Value).ToList();
+                sql = "SELECT " + string.Join(", ", cols.Select((c, i) => $"__w.{Q(ColAlias(c, i))} AS {Q(names[i])}")) + $" FROM ({sql}) AS __w";
+                cols = cols.Select((c, i) => new Column(names[i], c.Type, c.Nullable)).ToList();
+            }
+            var key = "__cte_" + name.ToLowerInvariant();
+            ctes.Add((key, sql));
+            localCtes[name] = (key, cols);
+        }
+    }
     Dictionary<string, List<Column>> cteCols = new(StringComparer.OrdinalIgnoreCase);
 
     // ------------------------------------------------------------ queries
@@ -183,6 +204,13 @@ public sealed partial class Engine
     {
         switch (tr)
         {
+            case NamedTableReference nt when nt.SchemaObject.Identifiers.Count == 1 && localCtes.ContainsKey(nt.SchemaObject.BaseIdentifier.Value):
+                {
+                    var (key, ccols) = localCtes[nt.SchemaObject.BaseIdentifier.Value];
+                    var alias = nt.Alias?.Value ?? nt.SchemaObject.BaseIdentifier.Value;
+                    scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? alias : null, BaseName = alias, Cols = ccols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList() });
+                    return $"{Q(key)} AS {Q(alias)}";
+                }
             case NamedTableReference nt:
                 {
                     var obj = ResolveObject(nt.SchemaObject);
