@@ -93,21 +93,38 @@ public sealed partial class Engine : IDisposable
         if (!attached.Contains(alias))
         {
             if (TranCount > 0) throw new SqlError(3930, 16, $"The stand-in cannot open database '{canon}' inside a transaction; reference it once before BEGIN TRANSACTION.");
+            if (attached.Count >= MaxAttached)
+            {
+                // SQLite attaches at most 10 files: let go of the one used longest ago
+                var victim = mru.FirstOrDefault(a => attached.Contains(a) && !stmtAttached.Contains(a))
+                             ?? throw new SqlError(3930, 16, "One statement uses more databases than the stand-in can open at once (10).");
+                Server.Exec(Conn, $"DETACH DATABASE {Q(victim)}");
+                attached.Remove(victim);
+            }
             Server.Exec(Conn, $"ATTACH DATABASE @p AS {Q(alias)}", ("@p", Srv.FileOf(canon)));
             Server.EnsureSystemTables(Conn, Q(alias));
             attached.Add(alias);
         }
+        mru.Remove(alias); mru.Add(alias); stmtAttached.Add(alias);
         return Q(alias);
     }
+
+    const int MaxAttached = 10;
+    readonly List<string> mru = new();
+    readonly HashSet<string> stmtAttached = new(StringComparer.OrdinalIgnoreCase);
 
     void AttachAll()
     {
         CheckVersion();
-        foreach (var db in Srv.Registry().Keys)
+        // the databases this session used most recently first, then the rest, while SQLite allows
+        var order = Enumerable.Reverse(mru).Concat(Srv.Registry().Keys.Select(k => k.ToLowerInvariant())).Distinct().ToList();
+        foreach (var db in order)
         {
-            if (db.Equals(Db, StringComparison.OrdinalIgnoreCase) || attached.Contains(db.ToLowerInvariant())) continue;
-            try { SchemaFor(db); } catch (SqliteException) { break; } /* attach limit reached */ catch (SqlError) { }
+            if (attached.Count >= MaxAttached) break;
+            if (db.Equals(Db, StringComparison.OrdinalIgnoreCase) || attached.Contains(db) || Srv.CanonicalName(db) == null) continue;
+            try { SchemaFor(db); } catch (SqliteException) { break; } catch (SqlError) { }
         }
+        stmtAttached.Clear();
     }
 
     string DbOfSchema(string schema) => schema == "main" ? Db : schema == "temp" ? "tempdb" : Srv.CanonicalName(schema.Trim('"')) ?? schema.Trim('"');

@@ -59,7 +59,7 @@ public sealed class Session
     {
         try { if (eng.TranCount > 0) { eng.TranCount = 0; Server.Exec(eng.Conn, "ROLLBACK"); } } catch { }
         var old = eng.Db;
-        eng.Open(loginDb);
+        try { eng.Open(loginDb); } catch (SqlError) { eng.Open("master"); } // renamed or dropped since login
         eng.Vars.Clear(); eng.FmtOnly = false; eng.NoCount = false; eng.PendingBulk = null; eng.LastIdentity = null;
         prepared.Clear();
         w.EnvChangeBytes(18, Array.Empty<byte>(), Array.Empty<byte>());

@@ -158,7 +158,7 @@ public sealed partial class Engine
     // ------------------------------------------------------------ statements
     void RunStatement(TSqlStatement st)
     {
-        UsedVars.Clear(); ctes.Clear(); cteCols.Clear(); localCtes.Clear();
+        UsedVars.Clear(); ctes.Clear(); cteCols.Clear(); localCtes.Clear(); stmtAttached.Clear();
         if (st is StatementWithCtesAndXmlNamespaces sw) DeclareCtes(sw.WithCtesAndXmlNamespaces);
         LastAssignments = null;
         if (Srv.Verbose) Console.Error.WriteLine($"[{Spid}] {st.GetType().Name}: {Frag(st).Replace('\n', ' ')}");
@@ -1051,7 +1051,7 @@ public sealed partial class Engine
                 SendQuery(CatalogRows("databases", out var dc), dc); return true;
             case "sp_tables":
                 SendQuery(CatalogRows("is_tables", out var tc), tc); return true;
-            case "sp_configure": case "sp_dboption": case "sp_addextendedproperty": case "sp_updatestats": case "sp_changedbowner": case "sp_addlogin": case "sp_adduser": case "sp_grantdbaccess": case "sp_addsrvrolemember": case "sp_addrolemember": case "sp_defaultdb": case "sp_password": case "sp_reset_connection": case "sp_unprepare":
+            case "sp_refreshview": case "sp_recompile": case "sp_lock": case "sp_who": case "sp_who2": case "sp_configure": case "sp_dboption": case "sp_addextendedproperty": case "sp_updatestats": case "sp_changedbowner": case "sp_addlogin": case "sp_adduser": case "sp_grantdbaccess": case "sp_addsrvrolemember": case "sp_addrolemember": case "sp_defaultdb": case "sp_password": case "sp_reset_connection": case "sp_unprepare":
                 return true;
         }
         return false;
