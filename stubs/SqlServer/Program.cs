@@ -21,6 +21,8 @@ public static class Program
             else if (args[i] == "--port") port = int.Parse(args[++i]);
         }
         var srv = new Server(data);
+        int mk = Array.IndexOf(args, "--make-file");
+        if (mk >= 0 && mk + 2 < args.Length) return MakeFile(srv, args[mk + 1], args[mk + 2]);
         if (scripts != null && Directory.Exists(scripts)) RunScripts(srv, scripts);
 
         var addrs = new List<IPAddress> { IPAddress.Loopback };
@@ -91,7 +93,33 @@ public static class Program
             using var eng = new Engine(srv, 1) { W = new TokenWriter() };
             eng.Open("master");
             eng.CreateDatabaseFile(name);
+            RunScript(eng, name, file);
+        }
+    }
+
+    /// <summary>--make-file SCRIPT OUT: writes the database file a T-SQL script describes (the kind of
+    /// file CREATE DATABASE .. FOR ATTACH and sp_attach_db take), then exits.</summary>
+    static int MakeFile(Server srv, string script, string outPath)
+    {
+        outPath = Path.GetFullPath(outPath);
+        Directory.CreateDirectory(Path.GetDirectoryName(outPath));
+        foreach (var f in new[] { outPath, outPath + "-wal", outPath + "-shm" }) if (File.Exists(f)) File.Delete(f);
+        var name = "__make_" + Guid.NewGuid().ToString("N");
+        using (var c = srv.Open(outPath)) { }
+        srv.Register(name, outPath);
+        try
+        {
+            using var eng = new Engine(srv, 1) { W = new TokenWriter() };
             eng.Open(name);
+            return RunScript(eng, Path.GetFileNameWithoutExtension(script), script) == 0 ? 0 : 1;
+        }
+        finally { srv.Unregister(name); }
+    }
+
+    static int RunScript(Engine eng, string name, string file)
+    {
+        {
+            eng.Open(eng.Srv.CanonicalName(name) ?? eng.Db);
             int ok = 0, failed = 0;
             foreach (var batch in Go.Split(File.ReadAllText(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)))
             {
@@ -101,6 +129,7 @@ public static class Program
                 eng.W.Buf.SetLength(0);
             }
             Console.Error.WriteLine($"database {name} created from {Path.GetFileName(file)}: {ok} batches ran, {failed} failed");
+            return failed;
         }
     }
 }
