@@ -186,7 +186,7 @@ public static class Catalog
         var sb = new StringBuilder();
         sb.Append(Server.Q(c.Name)).Append(' ').Append(c.Type.SqliteDecl);
         if (c.NotNull && !identity) sb.Append(" NOT NULL");
-        if (c.Default != null) sb.Append(" DEFAULT ").Append(c.Default);
+        if (c.Default != null) sb.Append(" DEFAULT (").Append(c.Default).Append(')');
         if (c.Type.IsString) sb.Append(" COLLATE TSQL");
         return sb.ToString();
     }

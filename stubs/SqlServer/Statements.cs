@@ -647,19 +647,27 @@ public sealed partial class Engine
             bool hasRows = Server.Scalar(Conn, $"SELECT 1 FROM {t.Schema}.{Q(t.Name)} LIMIT 1") != null;
             if (c.NotNull && c.Default == null && !ident && hasRows)
                 throw new SqlError(4901, 16, $"ALTER TABLE only allows columns to be added that can contain nulls, or have a DEFAULT definition specified, or the column being added is an identity or timestamp column, or alternatively if none of the previous conditions are satisfied the table must be empty to allow addition of this column. Column '{c.Name}' cannot be added to non-empty table '{t.Name}' because it does not satisfy these conditions.");
+            bool withValues = Frag(aa).Contains("WITH VALUES", StringComparison.OrdinalIgnoreCase);
+            bool added = false;
             if (!ident && c.Pk == 0 && (!c.NotNull || c.Default != null))
             {
-                Server.Exec(Conn, $"ALTER TABLE {t.Schema}.{Q(t.Name)} ADD COLUMN {Catalog.ColumnSql(c, false)}");
-                bool withValues = Frag(aa).Contains("WITH VALUES", StringComparison.OrdinalIgnoreCase);
-                if (!c.NotNull && c.Default != null && !withValues && hasRows) Server.Exec(Conn, $"UPDATE {t.Schema}.{Q(t.Name)} SET {Q(c.Name)} = NULL");
+                try
+                {
+                    Server.Exec(Conn, $"ALTER TABLE {t.Schema}.{Q(t.Name)} ADD COLUMN {Catalog.ColumnSql(c, false)}");
+                    if (!c.NotNull && c.Default != null && !withValues && hasRows) Server.Exec(Conn, $"UPDATE {t.Schema}.{Q(t.Name)} SET {Q(c.Name)} = NULL");
+                    added = true;
+                }
+                catch (SqliteException ex) when (ex.Message.Contains("non-constant default")) { } // rebuilt below
             }
-            else
+            if (!added)
             {
                 var ncols = t.Cols.Select(x => x.Clone()).ToList(); ncols.Add(c);
                 var t2 = new TableInfo { Schema = t.Schema, Name = t.Name, Cols = t.Cols, IdentityCol = ident ? c.Name : t.IdentityCol, Seed = ident ? seed : t.Seed, Incr = ident ? incr : t.Incr };
                 if (ident) Server.Exec(Conn, $"INSERT OR REPLACE INTO {t.Schema}.__identity(tbl,col,seed,incr,last) VALUES(@t,@c,@s,@i,@l)", ("@t", t.Name), ("@c", c.Name), ("@s", seed), ("@i", incr), ("@l", seed - incr));
                 var copy = SameCols(t);
                 if (ident) copy[c.Name] = $"{seed} + (row_number() OVER () - 1) * {incr}";
+                else if (c.Default != null && (c.NotNull || withValues)) copy[c.Name] = c.Default;
+                else copy[c.Name] = "NULL";
                 Catalog.Rebuild(Conn, t2, ncols, copy);
                 if (ident) Server.Exec(Conn, $"UPDATE {t.Schema}.__identity SET last = coalesce((SELECT max({Q(c.Name)}) FROM {t.Schema}.{Q(t.Name)}), seed - incr) WHERE tbl=@t", ("@t", t.Name));
             }
