@@ -647,7 +647,7 @@ public sealed partial class Engine
             bool hasRows = Server.Scalar(Conn, $"SELECT 1 FROM {t.Schema}.{Q(t.Name)} LIMIT 1") != null;
             if (c.NotNull && c.Default == null && !ident && hasRows)
                 throw new SqlError(4901, 16, $"ALTER TABLE only allows columns to be added that can contain nulls, or have a DEFAULT definition specified, or the column being added is an identity or timestamp column, or alternatively if none of the previous conditions are satisfied the table must be empty to allow addition of this column. Column '{c.Name}' cannot be added to non-empty table '{t.Name}' because it does not satisfy these conditions.");
-            bool withValues = Frag(aa).Contains("WITH VALUES", StringComparison.OrdinalIgnoreCase);
+            bool withValues = cd.DefaultConstraint?.WithValues == true || cd.Constraints.OfType<DefaultConstraintDefinition>().Any(d => d.WithValues);
             bool added = false;
             if (!ident && c.Pk == 0 && (!c.NotNull || c.Default != null))
             {
