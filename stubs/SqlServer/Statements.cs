@@ -232,7 +232,8 @@ public sealed partial class Engine
             case DropViewStatement dv2: DropModules(dv2.Objects, dv2.IsIfExists, "view"); return;
             case DropProcedureStatement dp: DropModules(dp.Objects, dp.IsIfExists, "procedure"); return;
             case DropFunctionStatement df: DropModules(df.Objects, df.IsIfExists, "function"); return;
-            case CreateIndexStatement: case DropIndexStatement: case AlterIndexStatement: case CreateStatisticsStatement: case UpdateStatisticsStatement: return;
+            case CreateIndexStatement ci: CreateIndex(ci); return;
+            case DropIndexStatement: case AlterIndexStatement: case CreateStatisticsStatement: case UpdateStatisticsStatement: return;
             case TriggerStatementBody: case DropTriggerStatement: case EnableDisableTriggerStatement: return;
             case ExecuteStatement ex: Execute(ex.ExecuteSpecification); return;
             case DbccStatement db: Dbcc(db); return;
@@ -767,6 +768,19 @@ public sealed partial class Engine
             try { Server.Exec(Conn, $"DELETE FROM {o.Schema}.__identity WHERE tbl=@t", ("@t", o.Table.Name)); } catch (SqliteException) { }
             Bump();
         }
+        Done(0, 0, false);
+    }
+
+    /// <summary>CREATE INDEX: kept as a SQLite index (names are per table in SQL Server, per file in SQLite).</summary>
+    void CreateIndex(CreateIndexStatement ci)
+    {
+        var o = ResolveObject(ci.OnName);
+        if (o.Kind != ObjKind.Table) throw new SqlError(1088, 16, $"Cannot find the object \"{ObjText(ci.OnName)}\" because it does not exist or you do not have permissions.");
+        var cols = ci.Columns.Select(c => c.Column.MultiPartIdentifier.Identifiers.Last().Value).ToList();
+        foreach (var c in cols) if (o.Table.Col(c) == null) throw new SqlError(1911, 16, $"Column name '{c}' does not exist in the target table or view.");
+        var name = "__ix_" + o.Table.Name + "_" + ci.Name.Value;
+        try { Server.Exec(Conn, $"CREATE {(ci.Unique ? "UNIQUE " : "")}INDEX IF NOT EXISTS {o.Schema}.{Q(name)} ON {Q(o.Table.Name)} ({string.Join(", ", cols.Select(Q))})"); }
+        catch (SqliteException ex) { throw Map(ex); }
         Done(0, 0, false);
     }
 
