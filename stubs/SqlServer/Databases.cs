@@ -237,7 +237,6 @@ public static class Catalog
         if (identity != null) SetIdentity(c, t.Schema, t.Name, identity, t.Seed, t.Incr, last);
     }
 
-    public static int ObjectId(string db, string name) => (int)((uint)StringComparer.OrdinalIgnoreCase.GetHashCode(db + "." + name) & 0x3FFFFFFF) + 1000;
     public static int ObjectIdStable(string db, string name)
     {
         // FNV-1a over the lower-cased name: the same id in every process

@@ -268,11 +268,9 @@ public sealed partial class Engine
                     var sql = TQuery(qd.QueryExpression, scope.Parent, out var cols);
                     if (qd.Columns != null && qd.Columns.Count > 0)
                     {
+                        // (query) AS t(a, b): rename through a wrapping select
                         var names = qd.Columns.Select(c => c.Value).ToList();
-                        sql = $"SELECT * FROM ({sql}) AS __d";
-                        // rename through a wrapping select
-                        var inner = TQuery(qd.QueryExpression, scope.Parent, out cols);
-                        var parts = new List<string>();
+                        var inner = sql;
                         sql = "SELECT " + string.Join(", ", cols.Select((c, i) => $"{Q("__d")}.{Q(ColAlias(c, i))} AS {Q(names[i])}")) + $" FROM ({inner}) AS __d";
                         cols = cols.Select((c, i) => new Column(names[i], c.Type, c.Nullable)).ToList();
                     }
