@@ -756,6 +756,26 @@ public sealed partial class Engine
     string TFunction(FunctionCall fc, Scope s, out SqlType t)
     {
         var name = fc.FunctionName.Value.ToLowerInvariant();
+        if (fc.CallTarget is MultiPartIdentifierCallTarget ct)
+        {
+            // user scalar function dbo.f(...): a body that is one RETURN expression is put in place
+            var ids = ct.MultiPartIdentifier.Identifiers.Select(i => i.Value).ToList();
+            var obj = ResolveParts(ids.Count >= 2 ? ids[^2] : null, ids[^1], fc.FunctionName.Value);
+            if (obj.Kind == ObjKind.Function && FirstStatement<FunctionStatementBody>(ParseDef(obj.Definition)) is { ReturnType: ScalarFunctionReturnType srt } f
+                && f.StatementList?.Statements.Count == 1 && (f.StatementList.Statements[0] as ReturnStatement ?? (f.StatementList.Statements[0] as BeginEndBlockStatement)?.StatementList.Statements.OfType<ReturnStatement>().SingleOrDefault()) is { Expression: not null } ret)
+            {
+                var map = new Dictionary<string, (string, SqlType)>(StringComparer.OrdinalIgnoreCase);
+                for (int i = 0; i < f.Parameters.Count; i++)
+                {
+                    var pt = TypeOf(f.Parameters[i].DataType);
+                    var sql = i < fc.Parameters.Count ? CoerceTo(fc.Parameters[i], TExpr(fc.Parameters[i], s, out var at), at, pt) : "NULL";
+                    map[f.Parameters[i].VariableName.Value] = (sql, pt);
+                }
+                subst.Push(map); var savedCtx = ctxDb; ctxDb = obj.Db;
+                try { var body = TExpr(ret.Expression, new Scope(), out _); t = TypeOf(srt.DataType); return "(" + body + ")"; }
+                finally { subst.Pop(); ctxDb = savedCtx; }
+            }
+        }
         if (fc.CallTarget != null && name is not ("object_id"))
         {
             // user scalar function dbo.f(...)
