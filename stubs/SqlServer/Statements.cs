@@ -718,7 +718,7 @@ public sealed partial class Engine
         var copy = SameCols(t);
         if (c.Type.IsInteger) copy[c.Name] = $"__toint({Q(c.Name)})";
         else if (c.Type.IsDecimal) copy[c.Name] = $"__todec({Q(c.Name)}, {c.Type.Scale})";
-        else if (c.Type.IsString && c.Type.Length > 0) copy[c.Name] = $"__tostr({Q(c.Name)}, 0, 0, -1)";
+        else if (c.Type.IsString && c.Type.Length > 0) copy[c.Name] = $"__fit(__tostr({Q(c.Name)}, 0, 0, -1), {c.Type.Length}, {(c.Type.Name is "char" or "nchar" ? 1 : 0)})";
         try { Catalog.Rebuild(Conn, t, ncols, copy); } catch (SqliteException ex) { throw Map(ex); }
         Bump();
         Done(0, 0, false);
