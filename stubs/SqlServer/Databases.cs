@@ -223,6 +223,14 @@ public static class Catalog
     /// <summary>Rebuilds a table with changed column definitions (SQLite cannot alter columns in place).</summary>
     public static void Rebuild(SqliteConnection c, TableInfo t, List<ColDef> newCols, Dictionary<string, string> copyFrom)
     {
+        // all or nothing: a failed copy leaves the table as it was
+        Server.Exec(c, "SAVEPOINT __rebuild");
+        try { RebuildSteps(c, t, newCols, copyFrom); Server.Exec(c, "RELEASE __rebuild"); }
+        catch { Server.Exec(c, "ROLLBACK TO __rebuild"); Server.Exec(c, "RELEASE __rebuild"); throw; }
+    }
+
+    static void RebuildSteps(SqliteConnection c, TableInfo t, List<ColDef> newCols, Dictionary<string, string> copyFrom)
+    {
         var tmp = "__rebuild_" + t.Name;
         var identity = t.IdentityCol != null && newCols.Any(x => x.Name.Equals(t.IdentityCol, StringComparison.OrdinalIgnoreCase)) ? t.IdentityCol : null;
         long last = 0;
