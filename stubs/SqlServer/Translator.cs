@@ -97,9 +97,9 @@ public sealed partial class Engine
         {
             var n = cr.MultiPartIdentifier.Identifiers.Last().Value;
             int i = cols.FindIndex(c => c.Name.Equals(n, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0) return (i + 1) + dir;
+            if (i >= 0) return (i + 1) + (cols[i].Type.IsString ? " COLLATE TSQL" : "") + dir;
         }
-        if (o.Expression is IntegerLiteral il) return il.Value + dir;
+        if (o.Expression is IntegerLiteral il && int.TryParse(il.Value, out var k) && k >= 1 && k <= cols.Count) return k + (cols[k - 1].Type.IsString ? " COLLATE TSQL" : "") + dir;
         return "1" + dir;
     }
 
@@ -158,7 +158,7 @@ public sealed partial class Engine
         if (from != null) sb.Append(" FROM ").Append(from);
         if (qs.WhereClause?.SearchCondition != null) sb.Append(" WHERE ").Append(TBool(qs.WhereClause.SearchCondition, scope));
         if (qs.GroupByClause != null)
-            sb.Append(" GROUP BY ").Append(string.Join(", ", qs.GroupByClause.GroupingSpecifications.Select(g => g is ExpressionGroupingSpecification eg ? TExpr(eg.Expression, scope, out _) : throw new SqlError(102, 15, "Unsupported GROUP BY"))));
+            sb.Append(" GROUP BY ").Append(string.Join(", ", qs.GroupByClause.GroupingSpecifications.Select(g => g is ExpressionGroupingSpecification eg ? GroupItem(eg.Expression, scope) : throw new SqlError(102, 15, "Unsupported GROUP BY"))));
         if (qs.HavingClause?.SearchCondition != null) { scope.Outputs = cols; sb.Append(" HAVING ").Append(TBool(qs.HavingClause.SearchCondition, scope)); }
         if (order != null)
         {
@@ -180,23 +180,30 @@ public sealed partial class Engine
     string BuildCountSource(string from, QuerySpecification qs, Scope scope)
         => "SELECT 1" + (from != null ? " FROM " + from : "") + (qs.WhereClause?.SearchCondition != null ? " WHERE " + TBool(qs.WhereClause.SearchCondition, scope) : "");
 
+    string GroupItem(ScalarExpression e, Scope scope)
+    {
+        var sql = TExpr(e, scope, out var t);
+        return t.IsString && e is not ColumnReferenceExpression ? sql + " COLLATE TSQL" : sql;
+    }
+
     string OrderItem(ExpressionWithSortOrder o, Scope scope, List<Column> cols)
     {
         string dir = o.SortOrder == SortOrder.Descending ? " DESC" : "";
-        if (o.Expression is IntegerLiteral il) return il.Value + dir;
+        string Pos(int i) => (i + 1) + (i < cols.Count && cols[i].Type.IsString ? " COLLATE TSQL" : "") + dir;
+        if (o.Expression is IntegerLiteral il && int.TryParse(il.Value, out var k)) return Pos(k - 1);
         if (o.Expression is ColumnReferenceExpression cr && cr.MultiPartIdentifier?.Count == 1)
         {
             var n = cr.MultiPartIdentifier.Identifiers[0].Value;
             int i = cols.FindIndex(c => c.Name.Equals(n, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0 && FindCol(cr, scope) == null) return (i + 1) + dir;
+            if (i >= 0 && FindCol(cr, scope) == null) return Pos(i);
         }
         if (o.Expression is StringLiteral sl)
         {
             int i = cols.FindIndex(c => c.Name.Equals(sl.Value, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0) return (i + 1) + dir;
+            if (i >= 0) return Pos(i);
         }
         var sql = TExpr(o.Expression, scope, out var t);
-        return sql + dir;
+        return sql + (t.IsString ? " COLLATE TSQL" : "") + dir;
     }
 
     // ------------------------------------------------------------ FROM
