@@ -186,7 +186,7 @@ public static class Catalog
         var sb = new StringBuilder();
         sb.Append(Server.Q(c.Name)).Append(' ').Append(c.Type.SqliteDecl);
         if (c.NotNull && !identity) sb.Append(" NOT NULL");
-        if (c.Default != null) sb.Append(" DEFAULT ").Append(c.Default);
+        if (c.Default != null) sb.Append(" DEFAULT (").Append(c.Default).Append(')');
         if (c.Type.IsString) sb.Append(" COLLATE TSQL");
         return sb.ToString();
     }
@@ -223,6 +223,14 @@ public static class Catalog
     /// <summary>Rebuilds a table with changed column definitions (SQLite cannot alter columns in place).</summary>
     public static void Rebuild(SqliteConnection c, TableInfo t, List<ColDef> newCols, Dictionary<string, string> copyFrom)
     {
+        // all or nothing: a failed copy leaves the table as it was
+        Server.Exec(c, "SAVEPOINT __rebuild");
+        try { RebuildSteps(c, t, newCols, copyFrom); Server.Exec(c, "RELEASE __rebuild"); }
+        catch { Server.Exec(c, "ROLLBACK TO __rebuild"); Server.Exec(c, "RELEASE __rebuild"); throw; }
+    }
+
+    static void RebuildSteps(SqliteConnection c, TableInfo t, List<ColDef> newCols, Dictionary<string, string> copyFrom)
+    {
         var tmp = "__rebuild_" + t.Name;
         var identity = t.IdentityCol != null && newCols.Any(x => x.Name.Equals(t.IdentityCol, StringComparison.OrdinalIgnoreCase)) ? t.IdentityCol : null;
         long last = 0;
@@ -237,7 +245,6 @@ public static class Catalog
         if (identity != null) SetIdentity(c, t.Schema, t.Name, identity, t.Seed, t.Incr, last);
     }
 
-    public static int ObjectId(string db, string name) => (int)((uint)StringComparer.OrdinalIgnoreCase.GetHashCode(db + "." + name) & 0x3FFFFFFF) + 1000;
     public static int ObjectIdStable(string db, string name)
     {
         // FNV-1a over the lower-cased name: the same id in every process
