@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Program-wide shared state. Every form reads and writes these same fields, so a value set in one
 ''' place is seen everywhere.
 ''' </summary>
-Module modPublic
+Public Module modPublic
     ''' <summary>
     ''' Created with no connection string, which must be set before Open. All callers share this one
     ''' instance.
