@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout Sanad_kol_moein_tafsily_asli_vabaste_a4_4A.rpt, as Form_chape_sanad2.4.vb print it.</summary>
+Public Class Sanad_kol_moein_tafsily_asli_vabaste_a4_4A
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "Sanad_kol_moein_tafsily_asli_vabaste_a4_4A.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.Sanad_kol_moein_tafsily_asli_vabaste_a4_4A.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout Sanade_DastorPayVelmelioShora.rpt, as Form_sanad_ha1Del.28.vb print it.</summary>
+Public Class Sanade_DastorPayVelmelioShora
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "Sanade_DastorPayVelmelioShora.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.Sanade_DastorPayVelmelioShora.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout Sanade_hazinehDeh7B.rpt, as Form_sanad_ha1Del.22.vb, Form_sanad_ha1a.14.vb print it.</summary>
+Public Class Sanade_hazinehDeh7B
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "Sanade_hazinehDeh7B.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.Sanade_hazinehDeh7B.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

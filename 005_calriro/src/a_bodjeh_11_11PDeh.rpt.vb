@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout a_bodjeh_11_11PDeh.rpt, as Cacheda_bodjeh_11_11PDeh.Designer.vb print it.</summary>
+Public Class a_bodjeh_11_11PDeh
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "a_bodjeh_11_11PDeh.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.a_bodjeh_11_11PDeh.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout mosharekat.rpt, as Form_Kh_DaryaftList.2.vb, Form_Kh_DaryaftListA.2.vb print it.</summary>
+Public Class mosharekat
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "mosharekat.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.mosharekat.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

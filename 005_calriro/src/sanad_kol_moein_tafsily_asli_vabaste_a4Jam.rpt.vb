@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout sanad_kol_moein_tafsily_asli_vabaste_a4Jam.rpt, as Form_chape_sanad2.4.vb, Form_sanad_ha1Del.16.vb, Form_sanad_ha1a.10.vb print it.</summary>
+Public Class sanad_kol_moein_tafsily_asli_vabaste_a4Jam
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "sanad_kol_moein_tafsily_asli_vabaste_a4Jam.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "calriro.sanad_kol_moein_tafsily_asli_vabaste_a4Jam.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

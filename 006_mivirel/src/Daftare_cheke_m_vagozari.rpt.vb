@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout Daftare_cheke_m_vagozari.rpt, as Form_chek_moshtary_a.10.vb print it.</summary>
+Public Class Daftare_cheke_m_vagozari
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "Daftare_cheke_m_vagozari.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.Daftare_cheke_m_vagozari.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

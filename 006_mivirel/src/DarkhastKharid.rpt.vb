@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout DarkhastKharid.rpt, as Form_DarkhastKharid1.7.vb, Form_DarkhastKharid2.4.vb print it.</summary>
+Public Class DarkhastKharid
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "DarkhastKharid.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.DarkhastKharid.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

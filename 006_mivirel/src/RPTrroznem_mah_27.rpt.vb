@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout RPTrroznem_mah_27.rpt, as Form_dafaterhesbdari_a.3.vb print it.</summary>
+Public Class RPTrroznem_mah_27
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "RPTrroznem_mah_27.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.RPTrroznem_mah_27.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout daftar_amval1.rpt, as Form_gozarsh_amval.4.vb print it.</summary>
+Public Class daftar_amval1
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "daftar_amval1.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.daftar_amval1.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

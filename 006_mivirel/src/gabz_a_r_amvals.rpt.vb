@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout gabz_a_r_amvals.rpt, as Form_Gabz_Anbar_riyali_amval1.3.vb, Form_Gabz_Anbar_riyali_amvalSanad1.7.vb, Form_SoratjalaseTahvil.11.vb print it.</summary>
+Public Class gabz_a_r_amvals
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "gabz_a_r_amvals.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.gabz_a_r_amvals.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

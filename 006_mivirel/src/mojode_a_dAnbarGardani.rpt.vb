@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout mojode_a_dAnbarGardani.rpt, as Form_anbargardani.vb print it.</summary>
+Public Class mojode_a_dAnbarGardani
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "mojode_a_dAnbarGardani.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.mojode_a_dAnbarGardani.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

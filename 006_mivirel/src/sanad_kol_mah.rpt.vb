@@ -1,0 +1,22 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>Report class over the layout sanad_kol_mah.rpt, as Form_search_sanad_kol_a.4.vb print it.</summary>
+Public Class sanad_kol_mah
+    Inherits ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "sanad_kol_mah.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "mivirel.sanad_kol_mah.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class
