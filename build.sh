@@ -43,12 +43,22 @@ for p in $PASS2; do
   $B "$p" || fail=1
 done
 cp -f 001_Fensaro/src/setting.ini bin/
+# The SQL Server stand-in, and the database files the code copies and attaches, made from db/.
+dotnet build -c Release -nologo -v:q -clp:ErrorsOnly stubs/SqlServer/SqlServer.csproj || fail=1
+mkdir -p bin/data/DataEmpty
+for f in FensaroCompany:DataEmpty/FENSARO_Data FensaroCompany:FENSARO_Data Fensaro_Sys:Fensaro_Sys_Data mivirel:mivirel; do
+  out="bin/data/${f#*:}.mdf"; src="db/${f%%:*}.sql"
+  [ "$out" -nt "$src" ] || dotnet stubs/SqlServer/bin/Release/net10.0/SqlServerStandIn.dll \
+    --data obj/sqlmake --make-file "$src" "$out" > obj/sqlmake.log 2>&1 || { cat obj/sqlmake.log; fail=1; }
+done
 [ $fail = 0 ] || { echo "BUILD FAILED"; exit 1; }
 [ "${1:-}" = build ] && exit 0
 
 # Tests: under Mono, with a virtual display for the forms; the SQL Server stand-in, where it is
 # built, serves the databases.
 export MONO_IOMAP=all
+export NTLM_USER_FILE="$ROOT/obj/sqldata/ntlm_user"
+bash stubs/SqlServer/start.sh || fail=1
 passed=0; failed=0
 for t in tests/*/*.??proj; do
   [ -e "$t" ] || continue
@@ -58,6 +68,7 @@ for t in tests/*/*.??proj; do
   failed=$((failed + $(echo "$line" | sed -E 's/.*Failed: +([0-9]+),.*/\1/')))
   passed=$((passed + $(echo "$line" | sed -E 's/.*Passed: +([0-9]+),.*/\1/')))
 done
+bash stubs/SqlServer/stop.sh
 echo "$passed passed, $failed failed"
 [ $failed = 0 ] || fail=1
 exit $fail
