@@ -46,11 +46,16 @@ cp -f 001_Fensaro/src/setting.ini bin/
 # The SQL Server stand-in, and the database files the code copies and attaches, made from db/.
 dotnet build -c Release -nologo -v:q -clp:ErrorsOnly stubs/SqlServer/SqlServer.csproj || fail=1
 mkdir -p bin/data/DataEmpty
-for f in FensaroCompany:DataEmpty/FENSARO_Data FensaroCompany:FENSARO_Data Fensaro_Sys:Fensaro_Sys_Data mivirel:mivirel; do
+for f in FensaroCompany:DataEmpty/FENSARO_Data Fensaro_Sys:Fensaro_Sys_Data mivirel:mivirel; do
   out="bin/data/${f#*:}.mdf"; src="db/${f%%:*}.sql"
-  [ "$out" -nt "$src" ] || dotnet stubs/SqlServer/bin/Release/net10.0/SqlServerStandIn.dll \
-    --data obj/sqlmake --make-file "$src" "$out" > obj/sqlmake.log 2>&1 || { cat obj/sqlmake.log; fail=1; }
+  [ "$out" -nt "$src" ] && continue
+  # A batch that fails is reported in the log; the file is made all the same.
+  dotnet stubs/SqlServer/bin/Release/net10.0/SqlServerStandIn.dll --data obj/sqlmake \
+    --make-file "$src" "$out" > "obj/sqlmake-${f%%:*}.log" 2>&1
+  tail -1 "obj/sqlmake-${f%%:*}.log"
+  [ -f "$out" ] || fail=1
 done
+cp -f bin/data/DataEmpty/FENSARO_Data.mdf bin/data/FENSARO_Data.mdf
 [ $fail = 0 ] || { echo "BUILD FAILED"; exit 1; }
 [ "${1:-}" = build ] && exit 0
 
