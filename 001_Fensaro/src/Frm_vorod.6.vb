@@ -382,10 +382,10 @@ Partial Public Class Frm_vorod
         prc.WaitForExit()
     End Sub
 
-    Private Sub Frm_vorod_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Frm_vorod_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Form2.Close()
     End Sub
-    Private Sub Frm_vorod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Frm_vorod_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Val(t1.Text) makes the code numeric, so non-numeric input deletes the FrmFlag rows for
         ' code 0.
         Call objDbfunctions.FunQry_Sys(" delete from FrmFlag where CodeKarbar='" & Val(t1.Text) & "' ", ClsFunction.DataType.DataTable)
@@ -396,7 +396,7 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub Frm_vorod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Frm_vorod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' t1 stays disabled until Shown, so no user lookup runs while Load is still working.
         t1.Enabled = False
         Try
@@ -455,7 +455,7 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub t1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub t1_TextChanged(sender As Object, e As EventArgs) Handles t1.TextChanged
         ' This runs on every keystroke and matches only users with GFaal '0'. Val makes "12a"
         ' match code 12 and an empty box match code 0.
         dt = objDbfunctions.FunQry_Sys("SELECT name FROM User_Sys where  GFaal='0' and  code='" & Val(t1.Text) & "'", ClsFunction.DataType.DataTable)
@@ -467,11 +467,11 @@ Partial Public Class Frm_vorod
         End If
     End Sub
 
-    Private Sub t1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub t1_KeyDown(sender As Object, e As KeyEventArgs) Handles t1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then t3.Focus()
     End Sub
 
-    Private Sub t3_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub t3_KeyDown(sender As Object, e As KeyEventArgs) Handles t3.KeyDown
         If e.KeyCode = Keys.Up Then t1.Focus()
         ' Handled keeps Enter and Down from also being processed by t3 before focus moves to the
         ' button.
@@ -491,7 +491,7 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub Frm_vorod_Shown(sender As Object, e As EventArgs)
+    Private Sub Frm_vorod_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             ' AddFontResource makes the font usable for this session without installing it. A
             ' failure leaves the default font in use.
@@ -509,7 +509,7 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub ButtonX1_Click_1(sender As Object, e As EventArgs)
+    Private Sub ButtonX1_Click_1(sender As Object, e As EventArgs) Handles ButtonX1.Click
         StartStop()
     End Sub
 

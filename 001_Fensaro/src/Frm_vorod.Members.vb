@@ -23,12 +23,15 @@ Partial Public Class Frm_vorod
     Private Sub ShabakeA()
         set_data.takkarbar = False
         sting1 = Trim(s1)
+        ' The reports sign in to the server the same way.
+        set_data.user_nameKoli = "fensaro"
+        set_data.user_pasKoli = ""
         OpenSession("user id =fensaro ; password= ")
     End Sub
 
     ''' <summary>
     ''' Points the session's connections at sting1: the system database (setting.ini line 2),
-    ''' and opens it; the company connections are set when a company is chosen.
+    ''' and the default company's databases (the company list can choose another later).
     ''' </summary>
     Private Sub OpenSession(ByVal login As String)
         set_data.ServerName = sting1
@@ -41,6 +44,22 @@ Partial Public Class Frm_vorod
             set_data.con_Sys.Open()
         Catch ex As Exception
         End Try
+        ' The company database: the default one (shercat.pishfarz), else the first.
+        Dim company As DataTable = objDbfunctions.FunQry_Sys(" select top 1 id, name, database_name from shercat order by pishfarz desc, id ", ClsFunction.DataType.DataTable)
+        If company.Rows.Count > 0 Then
+            Dim db As String = Trim(company.Rows(0)("database_name").ToString)
+            modPublic.id_shercat = CInt(Val(company.Rows(0)("id").ToString))
+            set_data.name_shercat = Trim(company.Rows(0)("name").ToString)
+            set_data.databaseName = db
+            set_data.constring = "server=" & sting1 & "; database=" & db & " ;" & login
+            set_data.con.ConnectionString = set_data.constring
+            set_data.conErsal.ConnectionString = set_data.constring
+            set_data.conImage.ConnectionString = "server=" & sting1 & "; database=" & db & "Image ;" & login
+            Try
+                set_data.con.Open()
+            Catch ex As Exception
+            End Try
+        End If
     End Sub
 
     ''' <summary>

@@ -10,7 +10,7 @@ Partial Public Class Frm_vorod
 
     Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
 
         Dim dtsher As New DataTable
 
