@@ -424,8 +424,8 @@ CREATE TABLE [dbo].[date] (
 GO
 
 CREATE TABLE [dbo].[entagal_amval1] (
-    [salmali] int NULL,
-    [id] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
     [Date] char(10) NULL,
     [CodeKMabda] nvarchar(50) NULL,
     [CodeMMabda] nvarchar(50) NULL,
@@ -433,17 +433,19 @@ CREATE TABLE [dbo].[entagal_amval1] (
     [CodeMMagsad] nvarchar(50) NULL,
     [sharh] nvarchar(500) NULL,
     [falag] char(1) NULL,
-    [Sabt] bit NULL DEFAULT ((0))
+    [Sabt] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval1] PRIMARY KEY ([salmali], [id])
 )
 GO
 
 CREATE TABLE [dbo].[entagal_amval2] (
-    [salmali] int NULL,
-    [id] int NULL,
-    [r] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
+    [r] int NOT NULL,
     [CodeKTahvilgirande] int NULL DEFAULT ((0)),
     [CodeMTahvilgirande] int NULL DEFAULT ((0)),
-    [IdAmval] int NULL DEFAULT ((0))
+    [IdAmval] int NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval2] PRIMARY KEY ([salmali], [id], [r])
 )
 GO
 
@@ -658,13 +660,14 @@ CREATE TABLE [dbo].[falag_form] (
 GO
 
 CREATE TABLE [dbo].[forosh_amval] (
-    [code_f] int NULL,
-    [salmali] int NULL,
+    [code_f] int NOT NULL,
+    [salmali] int NOT NULL,
     [date_f] nvarchar(10) NULL,
     [sh_amval] numeric(12, 0) NULL,
     [Mab] numeric(18, 0) NULL,
     [sh_soratjalase] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL
+    [sharh] nvarchar(500) NULL,
+    CONSTRAINT [PK_forosh_amval] PRIMARY KEY ([code_f], [salmali])
 )
 GO
 
@@ -1075,7 +1078,10 @@ CREATE TABLE [dbo].[pardakht2] (
     [salmali] int NULL,
     [code_d] int NULL DEFAULT ((0)),
     [r] int NULL,
-    [shomare_parvand] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
     [code_g_h_a] int NULL DEFAULT ((0)),
     [code_k_h_a] nvarchar(50) NULL,
     [code_m_h_a] nvarchar(50) NULL,
@@ -1090,27 +1096,7 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_t2_t_a] nvarchar(50) NULL,
     [code_gv_t_a] nvarchar(50) NULL,
     [code_zv_t_a] nvarchar(50) NULL,
-    [code_m1_t_a] nvarchar(50) NULL,
-    [code_m2_t_a] nvarchar(50) NULL,
-    [code_m3_t_a] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [noe] smallint NULL DEFAULT ((0)),
-    [vaziat] nvarchar(50) NULL,
-    [vaziat_farsi] nvarchar(50) NULL,
-    [code_bank_shobe] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_bank] nvarchar(50) NULL,
-    [name_bank] nvarchar(200) NULL,
-    [code_chek] nvarchar(50) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
-    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [shomare_parvand] nvarchar(50) NULL,
     [noe_chek] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
     [flag] bit NULL DEFAULT ((0)),
@@ -1119,22 +1105,39 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_m_bank] nvarchar(50) NULL,
     [code_t_bank] nvarchar(50) NULL,
     [code_t2_bank] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
     [salmali_aval] nvarchar(50) NULL,
     [saheb_chek] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
     [IdNagde] int NULL DEFAULT ((0)),
     [date_daryaft] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
     [SharhChek] nvarchar(500) NULL,
     [m1] int NULL DEFAULT ((0)),
     [m2] int NULL DEFAULT ((0)),
     [m3] int NULL DEFAULT ((0)),
+    [code_bank_shobe] nvarchar(50) NULL,
     [code_m1_h_a] nvarchar(50) NULL,
     [code_m2_h_a] nvarchar(50) NULL,
     [code_m3_h_a] nvarchar(50) NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
+    [code_m1_t_a] nvarchar(50) NULL,
+    [code_m2_t_a] nvarchar(50) NULL,
+    [code_m3_t_a] nvarchar(50) NULL,
     [darvach] nvarchar(150) NULL,
     [vaziatghabl] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [mab_chek] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
@@ -1167,7 +1170,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1337,7 +1340,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1365,28 +1368,26 @@ GO
 
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [d_s_kh] nvarchar(50) NULL,
     [ramze] nvarchar(50) NULL,
-    [sal] int NULL,
+    [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [kala] bit NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
     [shercat] nvarchar(50) NULL,
     [sal_mali] nvarchar(50) NULL,
     [anbar] nvarchar(50) NULL,
     [vahed] nvarchar(50) NULL,
+    [kala] bit NULL,
     [hasab] nvarchar(50) NULL,
     [tarif_karbar] nvarchar(50) NULL,
     [takhir_ramz] nvarchar(50) NULL,
+    [tahia_poshtiban] nvarchar(50) NULL,
+    [bazyabi_poshtiban] nvarchar(50) NULL,
     [bazkardan_gofl] nvarchar(50) NULL,
     [gabz_riali] nvarchar(50) NULL,
     [havale_riali] nvarchar(50) NULL,
     [entagal_anbar] nvarchar(50) NULL,
     [gabz_amval] nvarchar(50) NULL,
+    [havale_amval] nvarchar(50) NULL,
+    [forosh_amval] nvarchar(50) NULL,
     [mojode_aval] nvarchar(50) NULL,
     [kardaks] nvarchar(50) NULL,
     [gozaresh_anbardari] nvarchar(50) NULL,
@@ -1397,7 +1398,9 @@ CREATE TABLE [dbo].[vorod] (
     [entagalamval] nvarchar(50) NULL,
     [DarkhastKar] nvarchar(50) NULL,
     [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL
+    [DarkhastKala] nvarchar(50) NULL,
+    [d_s_kh] nvarchar(50) NULL,
+    [sal] int NULL DEFAULT ((0))
 )
 GO
 
@@ -1424,41 +1427,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [PrintOragM] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
     [Darsadkhak] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_m] (
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_sh] (
-    [date_chek] nvarchar(10) NULL,
-    [salmali] int NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [Vazeyat] nvarchar(20) NULL
 )
 GO
 
@@ -1489,20 +1457,6 @@ CREATE TABLE [dbo].[daftar_amval] (
     [sh_soratjalase] nvarchar(50) NULL,
     [Mab] numeric(18, 0) NULL,
     [mojode] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftarrozname] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr3] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Expr2] nvarchar(50) NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sabt_gati] int NULL,
-    [code] numeric(18, 0) NULL
 )
 GO
 
@@ -1546,18 +1500,6 @@ CREATE TABLE [dbo].[mab_kardaks1] (
 )
 GO
 
-CREATE TABLE [dbo].[moro_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[moror_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[moshakhasat_b] (
     [name_b] nvarchar(200) NULL,
     [name_sh] nvarchar(200) NULL,
@@ -1566,46 +1508,6 @@ CREATE TABLE [dbo].[moshakhasat_b] (
     [code1] nvarchar(50) NULL,
     [code2] nvarchar(50) NULL,
     [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[rozname_moin] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr2] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_hasab] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[sanad_1] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[yaft_sanad_kol] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [mablag_bas] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [r] int NULL,
-    [Date] char(10) NULL,
-    [code_hasab] int NULL,
-    [name2] nvarchar(200) NULL,
-    [sharh_artical] nvarchar(500) NULL,
-    [code] numeric(18, 0) NULL,
-    [code2] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sh_atf] int NULL,
-    [noe_atf] nvarchar(50) NULL,
-    [sabt_gati] int NULL
 )
 GO
 
@@ -1643,5 +1545,60 @@ CREATE VIEW [dbo].[sh_amval] AS SELECT        code_a, code_g, code_k, code_g_k, 
 GO
 
 CREATE VIEW [dbo].[sh_amval_vahedha] AS SELECT        code_a, code_g, code_k, code_g_k, code_m_k, name2, sh_amval, 'g' AS noe, vahad, mab_v, date,salmali FROM            dbo.g_anbar WHERE        (noe = 'b') UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval_vahedha
+GO
+
+-- ---------------------------------------------------------------------------------------------
+-- Views mivirel reads but never creates, written from its callers (accounting leftovers kept in
+-- this database: vouchers, receipts, payments, cheques; and the asset register).
+-- ---------------------------------------------------------------------------------------------
+
+-- Voucher lines with their header (Form_moro_asnad_a and the voucher search): code/name are the
+-- line's account, code2/name2 its subsidiary account.
+CREATE VIEW [dbo].[yaft_sanad_kol] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s1.noe, s1.Sabt AS sabt, s1.sabt_gati, s2.r,
+       s2.code_h AS code_hasab, s2.code_h AS code, s2.name_h_m AS name, s2.code_h_m AS code2, s2.name_h_m AS name2,
+       s2.sharh_articl AS sharh_artical, s2.mab_bad AS mablag_bad, s2.mab_bas AS mablag_bas, s2.sh_atf, s2.noe_atf
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
+GO
+
+-- Journal: one row per voucher with its debit and credit totals (Expr1, Expr2) and balance (Expr3).
+CREATE VIEW [dbo].[daftarrozname] AS
+SELECT s1.salmali, s1.code_s, s1.code_s AS code, s1.date_s AS [date], s1.sharh, s1.Sabt AS sabt, s1.sabt_gati,
+       (SELECT SUM(s2.mab_bad) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr1,
+       (SELECT SUM(s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr2,
+       (SELECT SUM(s2.mab_bad - s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr3
+FROM dbo.sanad1 AS s1
+GO
+
+-- Journal per account (debit Expr1, credit Expr2).
+CREATE VIEW [dbo].[rozname_moin] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s2.code_h AS code_hasab, SUM(s2.mab_bad) AS Expr1, SUM(s2.mab_bas) AS Expr2
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
+GROUP BY s1.salmali, s1.code_s, s1.date_s, s1.sharh, s2.code_h
+GO
+
+-- Debit total per voucher.
+CREATE VIEW [dbo].[sanad_1] AS
+SELECT salmali, code_s, SUM(mab_bad) AS mablag_bad FROM dbo.sanad2 GROUP BY salmali, code_s
+GO
+
+-- Received cheques (chek_kol_m) and issued cheques with their state (chek_kol_sh).
+CREATE VIEW [dbo].[chek_kol_m] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag FROM dbo.moror_dasta_chek
+GO
+CREATE VIEW [dbo].[chek_kol_sh] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag, vazeat AS vazeyat FROM dbo.moror_dasta_chek
+GO
+
+-- Numbers of receipts, payments and vouchers of each fiscal year (used to find the last dates).
+CREATE VIEW [dbo].[moror_daryaft] AS SELECT salmali, code_d FROM dbo.daryaft1
+GO
+CREATE VIEW [dbo].[moro_pardakht] AS SELECT salmali, code_p FROM dbo.pardakht1
+GO
+CREATE VIEW [dbo].[chek_date_daryaft] AS SELECT salmali, MAX(code_d) AS code_d FROM dbo.daryaft1 GROUP BY salmali
+GO
+CREATE VIEW [dbo].[chek_date_pardakht] AS SELECT salmali, MAX(code_p) AS code_p FROM dbo.pardakht1 GROUP BY salmali
+GO
+CREATE VIEW [dbo].[chek_date_sanad] AS SELECT salmali, MAX(code_s) AS code_s FROM dbo.sanad1 GROUP BY salmali
 GO
 
