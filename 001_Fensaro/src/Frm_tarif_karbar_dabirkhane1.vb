@@ -1,5 +1,5 @@
 ''' <summary>
-''' The user's row of the secretariat (vorod_dabirkhane; the password in pas, as the password change writes it), and the user's post in the organisation (t7) that the signature form shows.
+''' The user's row of the secretariat (vorod_dabirkhane: code and the password in Pas, as the password change writes it), and the user's post in the organisation (t7) that the signature form shows.
 ''' </summary>
 Public Class Frm_tarif_karbar_dabirkhane1
     Inherits Frm_tarif_karbar_paye
@@ -21,6 +21,12 @@ Public Class Frm_tarif_karbar_dabirkhane1
     Protected Overrides ReadOnly Property TableName() As String
         Get
             Return "vorod_dabirkhane"
+        End Get
+    End Property
+
+    Protected Overrides ReadOnly Property NameColumn() As String
+        Get
+            Return ""
         End Get
     End Property
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The user's row of the payroll (vorod_payroll; the password in pas, as the password change writes it).
+''' The user's row of the payroll (vorod_payroll: code and the password in Pas, as the password change writes it).
 ''' </summary>
 Public Class Frm_tarif_karbar_hogog
     Inherits Frm_tarif_karbar_paye
@@ -11,6 +11,12 @@ Public Class Frm_tarif_karbar_hogog
     Protected Overrides ReadOnly Property TableName() As String
         Get
             Return "vorod_payroll"
+        End Get
+    End Property
+
+    Protected Overrides ReadOnly Property NameColumn() As String
+        Get
+            Return ""
         End Get
     End Property
 

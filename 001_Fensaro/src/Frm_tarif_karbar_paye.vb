@@ -20,6 +20,13 @@ Public Class Frm_tarif_karbar_paye
         End Get
     End Property
 
+    ''' <summary>The column of the user's name ("" when the table keeps none).</summary>
+    Protected Overridable ReadOnly Property NameColumn() As String
+        Get
+            Return "name"
+        End Get
+    End Property
+
     Protected Overridable ReadOnly Property PasColumn() As String
         Get
             Return "ramze"
@@ -74,9 +81,9 @@ Public Class Frm_tarif_karbar_paye
             Dim d As New SqlCommand("delete from " & TableName & " where code=@code", Connection, tr)
             d.Parameters.AddWithValue("@code", Val(TextBox1.Text))
             d.ExecuteNonQuery()
-            Dim i As New SqlCommand("insert into " & TableName & " (code, name, " & PasColumn & ") values (@code, @name, @pas)", Connection, tr)
+            Dim i As New SqlCommand("insert into " & TableName & " (code, " & If(NameColumn = "", "", NameColumn & ", ") & PasColumn & ") values (@code, " & If(NameColumn = "", "", "@name, ") & "@pas)", Connection, tr)
             i.Parameters.AddWithValue("@code", Val(TextBox1.Text))
-            i.Parameters.AddWithValue("@name", Trim(TextBox2.Text))
+            If NameColumn <> "" Then i.Parameters.AddWithValue("@name", Trim(TextBox2.Text))
             i.Parameters.AddWithValue("@pas", StoredPassword(Trim(TextBox3.Text)))
             i.ExecuteNonQuery()
             tr.Commit()
