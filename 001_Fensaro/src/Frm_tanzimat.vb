@@ -61,18 +61,18 @@ Public Class Frm_tanzimat
     ''' <summary>Loads the chosen company's settings into the controls.</summary>
     Public Sub dt_show()
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry_Sys(" select PatchBakUp, BakupNoe, BakupNoeF, NameFont, SizeFont from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_Sys(" select * from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
         cc1.Text = "Tahoma"
         If dt.Rows.Count > 0 Then
             Dim r As DataRow = dt.Rows(0)
             t1.Text = r("PatchBakUp").ToString.Trim
             c1.Checked = r("BakupNoe").ToString.Trim = "1"
             c2.Checked = r("BakupNoeF").ToString.Trim = "1"
-            If r("NameFont").ToString.Trim <> "" Then
+            If dt.Columns.Contains("NameFont") AndAlso r("NameFont").ToString.Trim <> "" Then
                 If Not cc1.Items.Contains(r("NameFont").ToString.Trim) Then cc1.Items.Add(r("NameFont").ToString.Trim)
                 cc1.Text = r("NameFont").ToString.Trim
             End If
-            If Val(r("SizeFont").ToString) >= N1.Minimum And Val(r("SizeFont").ToString) <= N1.Maximum Then N1.Value = CDec(Val(r("SizeFont").ToString))
+            If dt.Columns.Contains("SizeFont") AndAlso Val(r("SizeFont").ToString) >= N1.Minimum And Val(r("SizeFont").ToString) <= N1.Maximum Then N1.Value = CDec(Val(r("SizeFont").ToString))
         End If
     End Sub
 

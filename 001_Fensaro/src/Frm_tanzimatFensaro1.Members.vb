@@ -10,7 +10,7 @@ Partial Public Class Frm_tanzimatFensaro1
     ''' </summary>
     Public Sub dt_show()
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry_Sys(" select top 1 system_mali_shahrdari, system_dabirkhane, system_payrol, system_daryaft, system_daramad, system_InfoDeh, SystemB, SystemAV, SystemPay, SystemGT, TDP, TDG from shercat ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_Sys(" select top 1 * from shercat order by id ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Dim r As DataRow = dt.Rows(0)
             set_narmafzar.NoeMali = CInt(Val(Flag(r, "system_mali_shahrdari")))
