@@ -96,7 +96,7 @@ Partial Public Class Frm_GozareshTajmi
                 code_b = dt.Rows(0)(2).ToString.Trim
                 code_da = dt.Rows(0)(3).ToString.Trim
                 code_dy = dt.Rows(0)(4).ToString.Trim
-                Form_entakhab_hasab1a.ShowDialog()
+                Form_entakhab_hasab1.ShowDialog()
             End If
         End If
     End Sub

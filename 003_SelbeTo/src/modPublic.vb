@@ -27,4 +27,10 @@ Public Module modPublic
     Public code_da As String = ""
     Public code_dy As String = ""
     Public name_shercat As String = ""
+
+    ''' <summary>The SQL Server sign-in the report connections use: the suite's user fensaro.</summary>
+    Public Sub set_user_pasword()
+        set_data.user_name = "fensaro"
+        set_data.user_pas = ""
+    End Sub
 End Module
