@@ -155,13 +155,13 @@ namespace Bravara
         /// The id of a new record of table in the chosen village: the id typed in when there is one,
         /// else one more than the largest id of the rows that extraWhere (" and ...") leaves.
         /// </summary>
-        public static string MaxId(string table, string typedId, string extraWhere)
+        public static string MaxId(string table, string typedId, string extraWhere = "")
         {
             return NextId(table, typedId, " where code_dy=@code_dy " + extraWhere);
         }
 
         /// <summary>MaxId over the whole table, not only the chosen village's rows.</summary>
-        public static string MaxIdBedomDeh(string table, string typedId, string extraWhere)
+        public static string MaxIdBedomDeh(string table, string typedId, string extraWhere = "")
         {
             return NextId(table, typedId, " where 1=1 " + extraWhere);
         }

@@ -210,7 +210,7 @@ namespace Bravara
             // The data source is bound only after every table is filled. Data added to the set
             // after this point would not be part of this binding.
             r1.SetDataSource(set);
-            Miritor.rep_set.seting(r1);
+            calriro.rep_set.seting(r1);
             // Id is inserted into the formula without quotes, so it must be numeric text or
             // Crystal cannot parse the formula. The code_dy value is quoted and trimmed the same
             // way as in the permit queries, so the filter matches the rows loaded above.

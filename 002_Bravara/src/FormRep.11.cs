@@ -232,7 +232,7 @@ namespace Bravara
             // stand at this point.
             rpt.SetDataSource(ds1);
 
-            Miritor.rep_set.seting(rpt);
+            calriro.rep_set.seting(rpt);
 
 
             // The record filter is built by concatenating Id unquoted as a number, so Id must be a
@@ -285,7 +285,7 @@ namespace Bravara
 
             Report.FardiRptAvarezFish rpt = new global::Bravara.Report.FardiRptAvarezFish();
             // Report settings are applied before the parameters are set, as in the permit print.
-            Miritor.rep_set.seting(rpt);
+            calriro.rep_set.seting(rpt);
 
 
             rpt.SetParameterValue("POstan", Classfrm.OstanName);

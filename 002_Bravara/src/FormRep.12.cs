@@ -199,7 +199,7 @@ namespace Bravara
 
             re1.SetDataSource(ds1);
 
-            Miritor.rep_set.seting(re1);
+            calriro.rep_set.seting(re1);
 
             // The selection formula repeats the code_dy and id filter inside the report. Id is
             // inserted unquoted, so it must be numeric text or the formula fails.

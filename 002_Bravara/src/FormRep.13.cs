@@ -220,7 +220,7 @@ namespace Bravara
 
 
             rpt.SetDataSource(dst);
-            rep_set.seting(rpt);
+            calriro.rep_set.seting(rpt);
 
 
             // This repeats the SQL filter inside the report. Id is inserted unquoted as a number,

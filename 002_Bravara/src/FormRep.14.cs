@@ -17,6 +17,7 @@ using Fensaro;
 using CrystalDecisions.Shared;
 using System.Net.Mail;
 using Miritor;
+using set_data = Fensaro.set_data;
 using ZXing;
 namespace Bravara
 {
@@ -274,7 +275,7 @@ namespace Bravara
             rep.SetDataSource(ds);
             // rep_set.seting is applied after SetDataSource and before the selection formula and
             // parameters are set.
-            rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             // Id is concatenated unquoted into the Crystal formula, so it must be numeric text, or
             // the formula fails when the report runs.

@@ -279,7 +279,7 @@ namespace Bravara
                 // The data source has to be attached before rep_set.seting and the parameter
                 // calls, because those act on the report with its tables already bound.
                 report.SetDataSource(ParvaneSave);
-                rep_set.seting(report);
+                calriro.rep_set.seting(report);
                 // Id is placed in the formula without quotes, so it must be numeric text. An empty
                 // Id leaves the formula ending in "=", and Crystal Reports rejects that formula.
                 report.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;

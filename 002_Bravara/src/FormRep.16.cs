@@ -215,7 +215,7 @@ namespace Bravara
 
             Da6666.Fill(ds.Tables["Table_ImageBarcode"]);
             r1.SetDataSource(ds);
-            Miritor.rep_set.seting(r1);
+            calriro.rep_set.seting(r1);
             // The selection formula repeats the SQL filter inside the report. Id is put in without
             // quotes, so it must be numeric or the formula fails.
             r1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
@@ -295,7 +295,7 @@ namespace Bravara
             }
 
             r1.SetDataSource(ds);
-            Miritor.rep_set.seting(r1);
+            calriro.rep_set.seting(r1);
 
             r1.SetParameterValue("Ostan", Bravara.Classfrm.OstanName);
             r1.SetParameterValue("Bakhsh", Classfrm.BakhshName);

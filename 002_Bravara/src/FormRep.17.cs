@@ -6,6 +6,7 @@ using System.Linq;
 using System.Windows.Forms;
 using Bravara.Report;
 using Miritor;
+using set_data = Fensaro.set_data;
 using ZXing;
 using System.IO;
 using Fensaro;
@@ -241,7 +242,7 @@ namespace Bravara
          
 
             a.SetDataSource(ds);
-            rep_set.seting(a);
+            calriro.rep_set.seting(a);
             // Id is placed unquoted into the formula, so it has to be numeric text.
             a.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
 

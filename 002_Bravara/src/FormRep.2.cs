@@ -205,7 +205,7 @@ namespace Bravara
             }
 
             t.SetDataSource(p);
-            Miritor.rep_set.seting(t);
+            calriro.rep_set.seting(t);
             // The selection formula puts Id in unquoted, so Id must be numeric here. code_dy is
             // quoted and trimmed, to match the parameter used in the SQL filters.
             t.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;

@@ -245,7 +245,7 @@ namespace Bravara
             // rep_set.seting runs after SetDataSource and before the selection formula and
             // parameters are set. Every parameter the report defines must be given a value before
             // the report is shown or printed.
-            rep_set.seting(crReport);
+            calriro.rep_set.seting(crReport);
             // Id is concatenated unquoted into the Crystal formula, so it must be numeric text.
             // The filter repeats the SQL WHERE clause, so the formula only narrows rows that are
             // already present.
@@ -381,7 +381,7 @@ namespace Bravara
             cmd6.Fill(myDS.Tables["H_Table_Parvane7"]);
 
             crReport.SetDataSource(myDS);
-            rep_set.seting(crReport);
+            calriro.rep_set.seting(crReport);
             // As in PrintParvaneCH, Id is placed unquoted into the formula, so it must be numeric
             // text.
             crReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;

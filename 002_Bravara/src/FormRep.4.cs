@@ -191,7 +191,7 @@ namespace Bravara
 
             khalafiorReport.SetDataSource(ds);
             // Applied after the data source is set and before parameters are given values.
-            Miritor.rep_set.seting(khalafiorReport);
+            calriro.rep_set.seting(khalafiorReport);
             // The selection formula inserts Id without quotes, so Id must be numeric text or the
             // formula fails.
             khalafiorReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
@@ -337,7 +337,7 @@ namespace Bravara
             da_DastorKar.Fill(ds.Tables["H_Table_JalaseDastorKar"]);
 
             SJReport.SetDataSource(ds);
-            Miritor.rep_set.seting(SJReport);
+            calriro.rep_set.seting(SJReport);
             // Id goes through ClsFunction.Val here, unlike the permit report, so the formula
             // receives a number even for non-numeric text.
             SJReport.RecordSelectionFormula = "{H_Table_Jalase.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Jalase.Id}=" + ClsFunction.Val(Id).ToString() + "   ";

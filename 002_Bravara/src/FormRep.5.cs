@@ -4,6 +4,7 @@ using System.Drawing;
 using System.Windows.Forms;
 using Fensaro;
 using Miritor;
+using set_data = Fensaro.set_data;
 using CrystalDecisions.Windows.Forms;
 using Janus.Windows.GridEX;
 using ZXing;
@@ -116,7 +117,7 @@ namespace Bravara
             // The data source must be set before the selection formula and parameters, because it
             // replaces the report's tables.
             doc.SetDataSource(ds);
-            rep_set.seting(doc);
+            calriro.rep_set.seting(doc);
             // Id is spliced into the formula unquoted, so it must be a numeric string. The filter
             // selects the same record that the parameterised queries loaded.
             doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() +
@@ -420,7 +421,7 @@ namespace Bravara
             da14.Fill(ds.Tables["Table_ImageBarcode"]);
             #endregion
             doc.SetDataSource(ds);
-            rep_set.seting(doc);
+            calriro.rep_set.seting(doc);
             // Id is spliced into the formula unquoted, so it must be numeric. The filter selects
             // the same record that the queries loaded.
             doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;

@@ -8,6 +8,7 @@ using System.Linq;
 using System.Windows.Forms;
 using Bravara.Report;
 using Miritor;
+using set_data = Fensaro.set_data;
 using System.IO;
 
 namespace Bravara
@@ -213,7 +214,7 @@ namespace Bravara
             da14.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
             da14.Fill(ds, "Table_ImageBarcode");
             r.SetDataSource(ds);
-            rep_set.seting(r);
+            calriro.rep_set.seting(r);
             // Even after the SQL filters, the report is limited again to this village and Id. Id
             // is inserted without quotes, so it has to be numeric text.
             r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
@@ -362,7 +363,7 @@ namespace Bravara
             AddParvaneParameters(da12, Id);
             da12.Fill(ds, "H_Table_Parvane7");
             r.SetDataSource(ds);
-            rep_set.seting(r);
+            calriro.rep_set.seting(r);
             r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
             // The parameter names used here (name_b, name_dy, name_sh, Sal) are the ones this
             // report layout declares. They differ from the certificate's names.

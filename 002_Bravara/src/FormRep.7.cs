@@ -154,7 +154,7 @@ namespace Bravara
             #endregion
 
             RepParvaneD.SetDataSource(DataSetPrsolParvaneold);
-            Miritor.rep_set.seting(RepParvaneD);
+            calriro.rep_set.seting(RepParvaneD);
             // The report filters its records again with the same code_dy and Id. Id is inserted
             // unquoted, so it must be numeric text.
             RepParvaneD.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
@@ -186,7 +186,7 @@ namespace Bravara
             ClsFunction.FunQry(false, "CREATE TABLE [dbo].[Table_ImageBarcode]([IdKarbar] [int] NOT NULL,[imgbarcod] [image] NULL, CONSTRAINT [PK_Table_ImageBarcode] PRIMARY KEY CLUSTERED ([IdKarbar] ASC)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON) ON [PRIMARY]) ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]");
             ClsFunction.FunQry(false, " delete from Table_ImageBarcode  ");
             Bravara.Report.RptAvarezBaZobale repryalod = new Bravara.Report.RptAvarezBaZobale();
-            Miritor.rep_set.seting(repryalod);
+            calriro.rep_set.seting(repryalod);
             // CodeListAvarez is trimmed and inserted unquoted, so it must be numeric text.
             repryalod.RecordSelectionFormula = "{Table_AR_Mohasebe_ZirList.code_dy}='" + Iddehyari + "'  and {Table_AR_Mohasebe_ZirList.IdMohasebe}=" + CodeListAvarez.Trim();
             repryalod.SetParameterValue("POstan", Classfrm.OstanName);

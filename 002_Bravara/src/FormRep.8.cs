@@ -32,7 +32,7 @@ namespace Bravara
             ClsFunction.FunQry(false, " delete from Table_ImageBarcode  ");
             Report.RptAvarez rptAvarez = new Report.RptAvarez();
 
-            Miritor.rep_set.seting(rptAvarez);
+            calriro.rep_set.seting(rptAvarez);
             Report.RptAvarez rv = rptAvarez;
 
 

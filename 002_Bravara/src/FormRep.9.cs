@@ -44,7 +44,7 @@ namespace Bravara
  ") ON [PRIMARY] TEXTIMAGE_ON [PRIMARY] ");
             ClsFunction.FunQry(false, " delete from Table_ImageBarcode  ");
             RptAvarez RptC = new RptAvarez();
-            rep_set.seting(RptC);
+            calriro.rep_set.seting(RptC);
 
             RptC.RecordSelectionFormula = "{Table_AR_Mohasebe_ZirList.code_dy}='" + Iddehyari + "'  and {Table_AR_Mohasebe_ZirList.IdMohasebe}="+CodeListAvarez.Trim();
             RptC.SetParameterValue("POstan", Classfrm.OstanName);

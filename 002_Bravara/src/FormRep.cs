@@ -45,7 +45,7 @@ namespace Bravara
            
             // Report settings are applied before the parameters are set here. The permit methods
             // apply them after SetDataSource instead.
-            Miritor.rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             // Each name passed to SetParameterValue must match a parameter defined in the report.
             // Crystal Reports throws on an unknown name.
@@ -75,7 +75,7 @@ namespace Bravara
 
             Bravara.Report.FardiRptAvarez2 rep = new Bravara.Report.FardiRptAvarez2();
             
-            Miritor.rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             rep.SetParameterValue("POstan", Classfrm.OstanName);
             rep.SetParameterValue("PBakhsh", Classfrm.BakhshName);
@@ -221,7 +221,7 @@ namespace Bravara
 
             // Report settings are applied after the data source is bound and before the selection
             // formula and parameters are set.
-            Miritor.rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             // This filters the bound main permit table again, by the trimmed code_dy and the Id.
             // Id is placed unquoted, so it must be numeric text.
@@ -357,7 +357,7 @@ namespace Bravara
 
             rep.SetDataSource(ds);
 
-            Miritor.rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
