@@ -14,6 +14,7 @@ using CrystalDecisions.Windows.Forms;
 using System.Data.SqlClient;
 using Janus.Windows.GridEX;
 using Miritor;
+using set_data = Fensaro.set_data;
 using System.IO;
 using System.Drawing.Imaging;
 using barcodeStandard = BarcodeLib.Barcode;

@@ -955,9 +955,9 @@ namespace Bravara
         private System.Windows.Forms.BindingSource SourceToolStrip;
         private System.Windows.Forms.BindingNavigator BindingNavigator1;
         private System.Windows.Forms.ToolStripLabel TitleLabel;
-        private System.Windows.Forms.ToolStripButton SaveButton;
+        internal System.Windows.Forms.ToolStripButton SaveButton;
         private System.Windows.Forms.ToolStripButton EditButton;
-        private System.Windows.Forms.ToolStripButton DeleteButton;
+        internal System.Windows.Forms.ToolStripButton DeleteButton;
         private System.Windows.Forms.ToolStripButton NewButton;
         private System.Windows.Forms.ToolStripButton PrintToolStripButton;
         private System.Windows.Forms.ToolStripButton ExportExcelButton;

@@ -6,6 +6,7 @@ using DevComponents.DotNetBar.Controls;
 using FarsiMessageBox;
 using Fensaro;
 using Miritor;
+using set_data = Fensaro.set_data;
 using Microsoft.VisualBasic.CompilerServices;
 namespace Bravara
 {

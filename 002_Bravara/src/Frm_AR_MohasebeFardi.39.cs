@@ -21,31 +21,31 @@ namespace Bravara
 {
     public partial class Frm_AR_MohasebeFardi : Form
     {
-        internal fensaro.TextboxX_chekadAll TMahT;
-        internal fensaro.TextboxX_chekadAll TMabGT;
-        internal fensaro.TextboxX_chekadAll TZaribGT;
-        internal fensaro.TextboxX_chekadAll TSumAvarez2;
-        internal fensaro.TextboxX_chekadAll TMabkol3;
-        internal fensaro.TextboxX_chekadAll TMT3;
-        internal fensaro.TextboxX_chekadAll TMabAvarez3;
-        internal fensaro.TextboxX_chekadAll TAvarezKarshenasi2;
-        internal fensaro.TextboxX_chekadAll TMasahatK3;
-        internal fensaro.TextboxX_chekadAll TZirBana;
-        internal fensaro.TextboxX_chekadAll TMsG;
-        internal fensaro.TextboxX_chekadAll TTolG;
-        internal fensaro.TextboxX_chekadAll TArzG;
-        internal fensaro.TextboxX_chekadAll TMsV;
-        internal fensaro.TextboxX_chekadAll TMSF;
-        internal fensaro.TextboxX_chekadAll TMST;
-        internal fensaro.TextboxX_chekadAll TMasAyan;
-        internal fensaro.TextboxX_chekadAll TMArse;
-        internal fensaro.TextboxX_chekadAll TMTon;
-        internal fensaro.TextboxX_chekadAll TMMokab;
-        internal fensaro.TextboxX_chekadAll TZekhamath;
-        internal fensaro.TextboxX_chekadAll TArzh;
-        internal fensaro.TextboxX_chekadAll TTolh;
-        internal fensaro.TextboxX_chekadAll TArzD;
-        internal fensaro.TextboxX_chekadAll TMabTon;
+        internal fensaro.TextboxX_fensaroAll TMahT;
+        internal fensaro.TextboxX_fensaroAll TMabGT;
+        internal fensaro.TextboxX_fensaroAll TZaribGT;
+        internal fensaro.TextboxX_fensaroAll TSumAvarez2;
+        internal fensaro.TextboxX_fensaroAll TMabkol3;
+        internal fensaro.TextboxX_fensaroAll TMT3;
+        internal fensaro.TextboxX_fensaroAll TMabAvarez3;
+        internal fensaro.TextboxX_fensaroAll TAvarezKarshenasi2;
+        internal fensaro.TextboxX_fensaroAll TMasahatK3;
+        internal fensaro.TextboxX_fensaroAll TZirBana;
+        internal fensaro.TextboxX_fensaroAll TMsG;
+        internal fensaro.TextboxX_fensaroAll TTolG;
+        internal fensaro.TextboxX_fensaroAll TArzG;
+        internal fensaro.TextboxX_fensaroAll TMsV;
+        internal fensaro.TextboxX_fensaroAll TMSF;
+        internal fensaro.TextboxX_fensaroAll TMST;
+        internal fensaro.TextboxX_fensaroAll TMasAyan;
+        internal fensaro.TextboxX_fensaroAll TMArse;
+        internal fensaro.TextboxX_fensaroAll TMTon;
+        internal fensaro.TextboxX_fensaroAll TMMokab;
+        internal fensaro.TextboxX_fensaroAll TZekhamath;
+        internal fensaro.TextboxX_fensaroAll TArzh;
+        internal fensaro.TextboxX_fensaroAll TTolh;
+        internal fensaro.TextboxX_fensaroAll TArzD;
+        internal fensaro.TextboxX_fensaroAll TMabTon;
 
         /// <summary>
         /// Recomputes the charge from the rate on every key release, then carries it into the total

@@ -4,6 +4,7 @@ using System.Windows.Forms;
 using DevComponents.DotNetBar;
 using Fensaro;
 using Miritor;
+using set_data = Fensaro.set_data;
 namespace Bravara
 {
     public partial class Frm_AR_PrintAvarez : Form

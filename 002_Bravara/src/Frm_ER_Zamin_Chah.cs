@@ -4,6 +4,7 @@ using System.Linq;
 using System.Windows.Forms;
 using Fensaro;
 using Miritor;
+using set_data = Miritor.set_data;
 using FarsiMessageBox;
 
 namespace Bravara
