@@ -152,7 +152,7 @@ namespace Bravara
             ada13.Fill(set.Tables["H_Table_Parvane7"]);
 
 
-            ZXing.IBarcodeWriter barcodeWriter = new ZXing.BarcodeWriter
+            ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter
             {
                 Format = ZXing.BarcodeFormat.QR_CODE,
             };

@@ -112,7 +112,7 @@ namespace Bravara
 
             ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter();
             barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE;
-            IBarcodeWriter writer = barcodeWriter;
+            ZXing.BarcodeWriter writer = barcodeWriter;
             // The QR code encodes the online verification URL for this code_dy and Id, so the
             // printed certificate can be checked against the server copy.
             Bitmap bmp = (Bitmap)writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);

@@ -124,7 +124,7 @@ namespace Bravara
                 //**************Barcode
                 BarcodeWriter qrcode = new BarcodeWriter();
                 qrcode.Format = BarcodeFormat.QR_CODE;
-                IBarcodeWriter heavyDutyWriter = qrcode;
+                ZXing.BarcodeWriter heavyDutyWriter = qrcode;
                 // The QR code encodes the verification page address with this village code and Id.
                 // A reader of the printed code can only open the matching permit if both values
                 // are present in the query string.

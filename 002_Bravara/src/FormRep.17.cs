@@ -99,7 +99,7 @@ namespace Bravara
 
             var writer = new ZXing.BarcodeWriter();
             writer.Format = ZXing.BarcodeFormat.QR_CODE;
-            IBarcodeWriter barc = writer;
+            ZXing.BarcodeWriter barc = writer;
 
             // With Id "0" no QR code or signatory is loaded, and those tables reach the report
             // empty.

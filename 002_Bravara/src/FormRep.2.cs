@@ -97,7 +97,7 @@ namespace Bravara
 
             barcodeWriter1.Format = ZXing.BarcodeFormat.QR_CODE;
 
-            ZXing.IBarcodeWriter barcodeWriter = barcodeWriter1;
+            ZXing.BarcodeWriter barcodeWriter = barcodeWriter1;
 
             // When Id is "0", no barcode, signers or image are loaded. The report still binds to
             // the permit tables filled above.

@@ -89,7 +89,7 @@ namespace Bravara
 
             // The writer is created even when Id is "0", but it is used only inside the branch
             // below.
-            ZXing.IBarcodeWriter barcodeWriter = new ZXing.BarcodeWriter { Format = ZXing.BarcodeFormat.QR_CODE };
+            ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter { Format = ZXing.BarcodeFormat.QR_CODE };
 
             // An Id of "0" skips the QR image, the barcode table and the signatory lookups
             // entirely. The permit tables are still queried, and the report is built from whatever

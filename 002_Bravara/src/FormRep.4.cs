@@ -92,7 +92,7 @@ namespace Bravara
             da13.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da13.Fill(ds.Tables["H_Table_Parvane7"]);
 
-            ZXing.IBarcodeWriter writer = new ZXing.BarcodeWriter() { Format = ZXing.BarcodeFormat.QR_CODE, };
+            ZXing.BarcodeWriter writer = new ZXing.BarcodeWriter() { Format = ZXing.BarcodeFormat.QR_CODE, };
             // The QR payload is a verification URL built from the current code_dy and the permit
             // Id, so the printed code resolves to this one certificate.
             var bitmap = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=3&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
