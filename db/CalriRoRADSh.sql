@@ -4,16 +4,30 @@
 
 CREATE TABLE [dbo].[AllDeh] (
     [IdKashvar] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
+    [IdOstan] int NULL,
+    [IdShahrstan] int NULL,
+    [IdBakhsh] int NULL,
+    [IdDehstan] int NULL,
     [Ostan] nvarchar(50) NULL,
     [Shahrstan] nvarchar(50) NULL,
     [Bakhsh] nvarchar(50) NULL,
     [Dehestan] nvarchar(50) NULL,
     [Abadi] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL
+    [id] int NULL,
+    [CodeDy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [adress] nvarchar(500) NULL,
+    [arm] image NULL,
+    [codeing_p] bit NULL,
+    [Sabt] bit NULL
 )
 GO
 
@@ -407,6 +421,21 @@ CREATE TABLE [dbo].[dasta_chek] (
 )
 GO
 
+CREATE TABLE [dbo].[DehAllE] (
+    [IdKashvar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [name_a] nvarchar(200) NULL,
+    [name_sh] nvarchar(200) NULL,
+    [name_b] nvarchar(200) NULL,
+    [name_da] nvarchar(200) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[dehyari] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
@@ -679,7 +708,7 @@ CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1124,7 +1153,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1291,7 +1320,8 @@ GO
 
 -- Voucher lines with their header (SelbeTo's consolidated reports).
 CREATE VIEW [dbo].[sanad] AS
-SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
+SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
+       s1.ekhtalaf, s1.code_sal, s2.code_mh, s2.code_h_m, s2.name_h_m, s2.sh_atf, s2.noe_atf, s2.shomare, s2.chek, s2.sh_fish, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
        s2.code_t2, s2.code_goroh, s2.code_zirgoroh, s2.sharh_articl, s2.mab_bad, s2.mab_bas, s1.code_a, s1.code_sh, s1.code_b, s1.code_da, s1.code_dy
 FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s AND s2.code_a = s1.code_a AND s2.code_sh = s1.code_sh AND s2.code_b = s1.code_b AND s2.code_da = s1.code_da AND s2.code_dy = s1.code_dy
 GO
@@ -1349,8 +1379,24 @@ GROUP BY sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.cod
          sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy)
 GO
 
--- SelbeTo calls tafrig_bodje_11 but never creates or alters it here: calriro's own text of it.
-CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+-- Revenue realised to @date per revenue head of the villages in report scope @Id, in thousand rials,
+-- with its current and development shares under the approved and the amended budget (SelbeTo's
+-- Frm_GozareshTajmi.12 reads by position: 0 name, 1 realised, 2/3 approved current/development
+-- share, 4 head code, 5/6 amended current/development share).
+CREATE PROCEDURE [dbo].[tafrig_bodje_11] (@sal int, @date char(10), @Id int) AS
+SELECT b.name_m,
+       ROUND(SUM(ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) / 1000, 0) AS jam_vosoli,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jari_m) / 100000, 0) AS sahm_jar_m,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jari_m)) / 100000, 0) AS sahm_omrani_m,
+       b.code_hm,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jarie_motamem) / 100000, 0) AS sahm_jar_motamem,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jarie_motamem)) / 100000, 0) AS sahm_omrani_motamem
+FROM dbo.budje_pishnahadi_daramad_show AS b
+     LEFT OUTER JOIN dbo.sanad_jam(@date, @Id) AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k
+        AND s.code_m = b.code_m AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh
+        AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+WHERE b.salmali = @sal AND b.code_g = 7 AND b.Id = @Id
+GROUP BY b.code_g, b.code_k, b.code_m, b.name_m, b.code_hm
 GO
 -- Views the code reads but never creates or writes, written from their callers: the table
 -- the view shows (b) with the further columns the callers read, looked up where a table holds them.
@@ -1363,7 +1409,7 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -1371,7 +1417,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -1383,5 +1429,15 @@ GO
 CREATE VIEW [dbo].[sanad2a] AS
 SELECT b.*
 FROM dbo.[sanad2] AS b
+GO
+
+CREATE VIEW [dbo].[sanadhazineomrani] AS
+SELECT b.*
+FROM dbo.[sanad] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasabhazineomrani] AS
+SELECT b.*
+FROM dbo.[serch_hasab] AS b
 GO
 
