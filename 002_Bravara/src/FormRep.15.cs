@@ -124,7 +124,7 @@ namespace Bravara
                 //**************Barcode
                 BarcodeWriter qrcode = new BarcodeWriter();
                 qrcode.Format = BarcodeFormat.QR_CODE;
-                IBarcodeWriter heavyDutyWriter = qrcode;
+                ZXing.BarcodeWriter heavyDutyWriter = qrcode;
                 // The QR code encodes the verification page address with this village code and Id.
                 // A reader of the printed code can only open the matching permit if both values
                 // are present in the query string.
@@ -279,7 +279,7 @@ namespace Bravara
                 // The data source has to be attached before rep_set.seting and the parameter
                 // calls, because those act on the report with its tables already bound.
                 report.SetDataSource(ParvaneSave);
-                rep_set.seting(report);
+                calriro.rep_set.seting(report);
                 // Id is placed in the formula without quotes, so it must be numeric text. An empty
                 // Id leaves the formula ending in "=", and Crystal Reports rejects that formula.
                 report.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
