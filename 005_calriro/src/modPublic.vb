@@ -62,4 +62,10 @@ Public Module modPublic
     Public DastrasiKarbaranJadid As Boolean = False
     Public sal99 As Boolean = False
     Public FrmFont As String = "Tahoma"
+    ''' <summary>The program folder (set_data.buffer), for the forms that name it alone.</summary>
+    Public ReadOnly Property buffer As String
+        Get
+            Return set_data.buffer
+        End Get
+    End Property
 End Module

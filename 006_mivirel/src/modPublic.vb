@@ -18,4 +18,9 @@ Public Module modPublic
     Public FlagKarbar As Integer
     ''' <summary>1 while the opening-balance date is still to be asked once.</summary>
     Public voroddate_moj_aval_dore_one_time As Integer
+
+    ''' <summary>A Shamsi date "yyyy/mm/dd" as the Gregorian "yyyy/MM/dd"; "" when it is no date.</summary>
+    Public Function ShamsiToMiladi(ByVal shamsi As String) As String
+        Return Global.fensaro.shamsi_to_miliadi.tabdil(shamsi)
+    End Function
 End Module
