@@ -68,4 +68,13 @@ Public Module modPublic
             Return set_data.buffer
         End Get
     End Property
+    ''' <summary>The chosen fiscal year (set_data.salmali), for the forms that name it alone.</summary>
+    Public Property salmali As Integer
+        Get
+            Return set_data.salmali
+        End Get
+        Set(ByVal value As Integer)
+            set_data.salmali = value
+        End Set
+    End Property
 End Module
