@@ -219,11 +219,13 @@ GO
 -- Base64, as in 009's Encrypt), with every User_set right. No company, licence or product rows.
 INSERT INTO [dbo].[User_Sys] ([code], [name], [ramze]) VALUES (1, N'مدیر سیستم', N'fDVb2zurnAU=')
 GO
+
 INSERT INTO [dbo].[User_set] ([code], [shercat], [poshtiban], [bazyabi], [goflshabakae], [karbaran], [tagirramz],
     [malishardari], [hogog_dastmozd], [dabirkhane]) VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
 GO
--- Views the code reads but never creates or writes, written from their callers: the table
--- the view shows (b) with the further columns the callers read, looked up where a table holds them.
+
+-- Views the code reads but never creates or writes, written from their callers where the
+-- code does not: a view over the table it shows (b) with the further columns the callers read.
 
 CREATE VIEW [dbo].[bakhshshow] AS
 SELECT b.*

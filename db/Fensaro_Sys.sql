@@ -287,6 +287,17 @@ CREATE TABLE [dbo].[VorodAll] (
 )
 GO
 
+-- Seed: one user who can sign in (code 1, password "1"; ramze is the password as the suite's text
+-- cipher writes it with the key "alid": Triple DES keyed by MD5 of the key, ECB, Base64, as in
+-- 009's Encrypt), with every right of User_set. No company, licence or product rows.
+INSERT INTO [dbo].[User_Sys] ([code], [name], [ramze], [Gfaal]) VALUES (1, N'مدیر سیستم', N'iukqIOdamsk=', 0)
+GO
+
+INSERT INTO [dbo].[User_set] ([code], [shercat], [poshtiban], [bazyabi], [goflshabakae], [karbaran], [tagirramz],
+    [malishardari], [hogog_dastmozd], [dabirkhane], [anbar], [systemkh], [modiriathasabdaridahyari])
+VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
+GO
+
 -- Record locks with the name of the user holding them (mivirel's FrmFlagShow over User_Sys, the
 -- user table of this database).
 CREATE VIEW [dbo].[FrmFlagShow] AS
@@ -296,12 +307,3 @@ SELECT dbo.FrmFlag.CodeKarbar, dbo.User_Sys.name AS NameKarbar, dbo.FrmFlag.FrmN
 FROM dbo.FrmFlag INNER JOIN dbo.User_Sys ON dbo.FrmFlag.CodeKarbar = dbo.User_Sys.code
 GO
 
--- Seed: one user who can sign in (code 1, password "1"; ramze is the password as the suite's text
--- cipher writes it with the key "alid": Triple DES keyed by MD5 of the key, ECB, Base64, as in
--- 009's Encrypt), with every right of User_set. No company, licence or product rows.
-INSERT INTO [dbo].[User_Sys] ([code], [name], [ramze], [Gfaal]) VALUES (1, N'مدیر سیستم', N'iukqIOdamsk=', 0)
-GO
-INSERT INTO [dbo].[User_set] ([code], [shercat], [poshtiban], [bazyabi], [goflshabakae], [karbaran], [tagirramz],
-    [malishardari], [hogog_dastmozd], [dabirkhane], [anbar], [systemkh], [modiriathasabdaridahyari])
-VALUES (1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
-GO
