@@ -4,16 +4,30 @@
 
 CREATE TABLE [dbo].[AllDeh] (
     [IdKashvar] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
+    [IdOstan] int NULL,
+    [IdShahrstan] int NULL,
+    [IdBakhsh] int NULL,
+    [IdDehstan] int NULL,
     [Ostan] nvarchar(50) NULL,
     [Shahrstan] nvarchar(50) NULL,
     [Bakhsh] nvarchar(50) NULL,
     [Dehestan] nvarchar(50) NULL,
     [Abadi] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL
+    [id] int NULL,
+    [CodeDy] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_posty] nvarchar(50) NULL,
+    [tel] nvarchar(50) NULL,
+    [fax] nvarchar(50) NULL,
+    [adress] nvarchar(500) NULL,
+    [arm] image NULL,
+    [codeing_p] bit NULL,
+    [Sabt] bit NULL
 )
 GO
 
@@ -407,6 +421,21 @@ CREATE TABLE [dbo].[dasta_chek] (
 )
 GO
 
+CREATE TABLE [dbo].[DehAllE] (
+    [IdKashvar] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [name_a] nvarchar(200) NULL,
+    [name_sh] nvarchar(200) NULL,
+    [name_b] nvarchar(200) NULL,
+    [name_da] nvarchar(200) NULL,
+    [name_dy] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[dehyari] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
@@ -679,7 +708,7 @@ CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1124,7 +1153,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1236,14 +1265,8 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
 )
 GO
 
-CREATE VIEW [dbo].[serch_hasabHazine] AS  SELECT        Salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, code_h, name_h, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2 FROM            dbo.serch_hasab WHERE        (code_g = '7') AND (code_k = 1 OR       code_k = 2) AND (code_t2 > 0) AND (code_dy = '00')
-GO
-
-CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@date char(10),@Id int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,        dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,     dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/1000,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'     THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/1000,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL    THEN round(dbo.boje_jam.mab_boje_p/1000,0) ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL     THEN round(dbo.boje_jam.mab_boje_m/1000,0) ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL    THEN round( dbo.boje_jam.mab_boje_motamem_p/1000,0) ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL     THEN round(dbo.boje_jam.mab_boje_motamem/1000,0) ELSE 0 END as mab_boje_motamem  ,  dbo.boje_jam.SabtOs, dbo.boje_jam.SabtSh, dbo.boje_jam.SabtBa, dbo.boje_jam.SabtDa, dbo.boje_jam.SabtDy FROM         dbo.boje_jam LEFT OUTER JOIN      dbo.sanad_jam ( @date,@Id ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali       and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND       dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND       dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND       dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND       dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND       dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND        dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND       dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND       dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND      dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy and  (dbo.boje_jam.code_g = '7')and  (dbo.boje_jam.Id =@Id  )   WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '7')  and  (dbo.boje_jam.Id =@Id  )
-GO
-
-CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@date char(10),@Id int) AS SELECT        dbo.budje_pishnahadi_daramad_show.code_g, dbo.budje_pishnahadi_daramad_show.code_k, dbo.budje_pishnahadi_daramad_show.code_m, dbo.budje_pishnahadi_daramad_show.code_t,  dbo.budje_pishnahadi_daramad_show.code_t2, dbo.budje_pishnahadi_daramad_show.code_hk, dbo.budje_pishnahadi_daramad_show.name_k, dbo.budje_pishnahadi_daramad_show.code_hm,    dbo.budje_pishnahadi_daramad_show.name_m, dbo.budje_pishnahadi_daramad_show.code_ht, dbo.budje_pishnahadi_daramad_show.name_t, dbo.budje_pishnahadi_daramad_show.code_h_t2,    dbo.budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) IS NOT NULL THEN round((sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) / 1000, 0)    ELSE 0 END AS jam_vosoli, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_p / 1000, 0)  ELSE 0 END AS mab_boje_p,    dbo.budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL    THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_m / 1000, 0)  ELSE 0 END AS mab_boje_m, dbo.budje_pishnahadi_daramad_show.sahm_jari_m,    CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem / 1000, 0)  ELSE 0 END AS mab_boje_motamem,    dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL     THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p / 1000, 0)  ELSE 0 END AS mab_boje_motamem_p, dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem_p,     dbo.budje_pishnahadi_daramad_show.SabtOs, dbo.budje_pishnahadi_daramad_show.SabtSh, dbo.budje_pishnahadi_daramad_show.SabtBa, dbo.budje_pishnahadi_daramad_show.SabtDa,     dbo.budje_pishnahadi_daramad_show.SabtDy, dbo.budje_pishnahadi_daramad_show.Sath, dbo.budje_pishnahadi_daramad_show.Id FROM            dbo.budje_pishnahadi_daramad_show LEFT OUTER JOIN    dbo.sanad_jam(@date, @Id) AS sanad_jam_1 ON dbo.budje_pishnahadi_daramad_show.Salmali = sanad_jam_1.salmali AND dbo.budje_pishnahadi_daramad_show.code_g = sanad_jam_1.code_g AND     dbo.budje_pishnahadi_daramad_show.code_k = sanad_jam_1.code_k AND dbo.budje_pishnahadi_daramad_show.code_m = sanad_jam_1.code_m AND     dbo.budje_pishnahadi_daramad_show.code_t = sanad_jam_1.code_t AND dbo.budje_pishnahadi_daramad_show.code_t2 = sanad_jam_1.code_t2 AND     dbo.budje_pishnahadi_daramad_show.code_a = sanad_jam_1.code_a AND dbo.budje_pishnahadi_daramad_show.code_sh = sanad_jam_1.code_sh AND    dbo.budje_pishnahadi_daramad_show.code_b = sanad_jam_1.code_b AND dbo.budje_pishnahadi_daramad_show.code_da = sanad_jam_1.code_da AND    dbo.budje_pishnahadi_daramad_show.code_dy = sanad_jam_1.code_dy AND  dbo.budje_pishnahadi_daramad_show.Id =@Id   WHERE        (dbo.budje_pishnahadi_daramad_show.Salmali = @sal) AND (dbo.budje_pishnahadi_daramad_show.code_g = '6') AND ( dbo.budje_pishnahadi_daramad_show.Id =@Id)
-GO
+-- Views the code reads but never creates or writes, written from their callers where the
+-- code does not: a view over the table it shows (b) with the further columns the callers read.
 
 -- ---------------------------------------------------------------------------------------------
 -- Views and routines SelbeTo reads in this database but never creates, written from its callers.
@@ -1282,16 +1305,20 @@ GO
 -- Coding by level: kol, moein, tafsili and tafsili2 rows with the name under the level's name.
 CREATE VIEW [dbo].[Coding_kol] AS SELECT c.*, c.Name AS name_k FROM dbo.Coding AS c WHERE c.CodeK > 0 AND c.CodeM = 0
 GO
+
 CREATE VIEW [dbo].[Coding_moein] AS SELECT c.*, c.Name AS name_m FROM dbo.Coding AS c WHERE c.CodeM > 0 AND c.CodeT1 = 0
 GO
+
 CREATE VIEW [dbo].[Codein_t1] AS SELECT c.*, c.Name AS name_t FROM dbo.Coding AS c WHERE c.CodeT1 > 0 AND c.CodeT2 = 0
 GO
+
 CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
 GO
 
 -- Voucher lines with their header (SelbeTo's consolidated reports).
 CREATE VIEW [dbo].[sanad] AS
-SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
+SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
+       s1.ekhtalaf, s1.code_sal, s2.code_mh, s2.code_h_m, s2.name_h_m, s2.sh_atf, s2.noe_atf, s2.shomare, s2.chek, s2.sh_fish, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
        s2.code_t2, s2.code_goroh, s2.code_zirgoroh, s2.sharh_articl, s2.mab_bad, s2.mab_bas, s1.code_a, s1.code_sh, s1.code_b, s1.code_da, s1.code_dy
 FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s AND s2.code_a = s1.code_a AND s2.code_sh = s1.code_sh AND s2.code_b = s1.code_b AND s2.code_da = s1.code_da AND s2.code_dy = s1.code_dy
 GO
@@ -1349,11 +1376,25 @@ GROUP BY sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.cod
          sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da, sanad2.code_dy)
 GO
 
--- SelbeTo calls tafrig_bodje_11 but never creates or alters it here: calriro's own text of it.
-CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+-- Revenue realised to @date per revenue head of the villages in report scope @Id, in thousand rials,
+-- with its current and development shares under the approved and the amended budget (SelbeTo's
+-- Frm_GozareshTajmi.12 reads by position: 0 name, 1 realised, 2/3 approved current/development
+-- share, 4 head code, 5/6 amended current/development share).
+CREATE PROCEDURE [dbo].[tafrig_bodje_11] (@sal int, @date char(10), @Id int) AS
+SELECT b.name_m,
+       ROUND(SUM(ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) / 1000, 0) AS jam_vosoli,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jari_m) / 100000, 0) AS sahm_jar_m,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jari_m)) / 100000, 0) AS sahm_omrani_m,
+       b.code_hm,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * b.sahm_jarie_motamem) / 100000, 0) AS sahm_jar_motamem,
+       ROUND(SUM((ISNULL(s.mab_bas, 0) - ISNULL(s.mab_bad, 0)) * (100 - b.sahm_jarie_motamem)) / 100000, 0) AS sahm_omrani_motamem
+FROM dbo.budje_pishnahadi_daramad_show AS b
+     LEFT OUTER JOIN dbo.sanad_jam(@date, @Id) AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k
+        AND s.code_m = b.code_m AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh
+        AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
+WHERE b.salmali = @sal AND b.code_g = 7 AND b.Id = @Id
+GROUP BY b.code_g, b.code_k, b.code_m, b.name_m, b.code_hm
 GO
--- Views the code reads but never creates or writes, written from their callers: the table
--- the view shows (b) with the further columns the callers read, looked up where a table holds them.
 
 CREATE VIEW [dbo].[budje_pishnahadi_hazineomrani_manabetamin_show] AS
 SELECT b.*
@@ -1363,7 +1404,7 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -1371,7 +1412,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[moein_hasab] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -1383,5 +1424,24 @@ GO
 CREATE VIEW [dbo].[sanad2a] AS
 SELECT b.*
 FROM dbo.[sanad2] AS b
+GO
+
+CREATE VIEW [dbo].[sanadhazineomrani] AS
+SELECT b.*
+FROM dbo.[sanad] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasabhazineomrani] AS
+SELECT b.*
+FROM dbo.[serch_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasabHazine] AS  SELECT        Salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, code_h, name_h, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2 FROM            dbo.serch_hasab WHERE        (code_g = '7') AND (code_k = 1 OR       code_k = 2) AND (code_t2 > 0) AND (code_dy = '00')
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@date char(10),@Id int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,        dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,     dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/1000,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'     THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/1000,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL    THEN round(dbo.boje_jam.mab_boje_p/1000,0) ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL     THEN round(dbo.boje_jam.mab_boje_m/1000,0) ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL    THEN round( dbo.boje_jam.mab_boje_motamem_p/1000,0) ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL     THEN round(dbo.boje_jam.mab_boje_motamem/1000,0) ELSE 0 END as mab_boje_motamem  ,  dbo.boje_jam.SabtOs, dbo.boje_jam.SabtSh, dbo.boje_jam.SabtBa, dbo.boje_jam.SabtDa, dbo.boje_jam.SabtDy FROM         dbo.boje_jam LEFT OUTER JOIN      dbo.sanad_jam ( @date,@Id ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali       and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND       dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND       dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND       dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND       dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND       dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND        dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND       dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND       dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND      dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy and  (dbo.boje_jam.code_g = '7')and  (dbo.boje_jam.Id =@Id  )   WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '7')  and  (dbo.boje_jam.Id =@Id  )
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@date char(10),@Id int) AS SELECT        dbo.budje_pishnahadi_daramad_show.code_g, dbo.budje_pishnahadi_daramad_show.code_k, dbo.budje_pishnahadi_daramad_show.code_m, dbo.budje_pishnahadi_daramad_show.code_t,  dbo.budje_pishnahadi_daramad_show.code_t2, dbo.budje_pishnahadi_daramad_show.code_hk, dbo.budje_pishnahadi_daramad_show.name_k, dbo.budje_pishnahadi_daramad_show.code_hm,    dbo.budje_pishnahadi_daramad_show.name_m, dbo.budje_pishnahadi_daramad_show.code_ht, dbo.budje_pishnahadi_daramad_show.name_t, dbo.budje_pishnahadi_daramad_show.code_h_t2,    dbo.budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) IS NOT NULL THEN round((sanad_jam_1.mab_bas - sanad_jam_1.mab_bad) / 1000, 0)    ELSE 0 END AS jam_vosoli, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_p / 1000, 0)  ELSE 0 END AS mab_boje_p,    dbo.budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL    THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_m / 1000, 0)  ELSE 0 END AS mab_boje_m, dbo.budje_pishnahadi_daramad_show.sahm_jari_m,    CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem / 1000, 0)  ELSE 0 END AS mab_boje_motamem,    dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem, CASE WHEN dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL     THEN round(dbo.budje_pishnahadi_daramad_show.mab_boje_motamem_p / 1000, 0)  ELSE 0 END AS mab_boje_motamem_p, dbo.budje_pishnahadi_daramad_show.sahm_jarie_motamem_p,     dbo.budje_pishnahadi_daramad_show.SabtOs, dbo.budje_pishnahadi_daramad_show.SabtSh, dbo.budje_pishnahadi_daramad_show.SabtBa, dbo.budje_pishnahadi_daramad_show.SabtDa,     dbo.budje_pishnahadi_daramad_show.SabtDy, dbo.budje_pishnahadi_daramad_show.Sath, dbo.budje_pishnahadi_daramad_show.Id FROM            dbo.budje_pishnahadi_daramad_show LEFT OUTER JOIN    dbo.sanad_jam(@date, @Id) AS sanad_jam_1 ON dbo.budje_pishnahadi_daramad_show.Salmali = sanad_jam_1.salmali AND dbo.budje_pishnahadi_daramad_show.code_g = sanad_jam_1.code_g AND     dbo.budje_pishnahadi_daramad_show.code_k = sanad_jam_1.code_k AND dbo.budje_pishnahadi_daramad_show.code_m = sanad_jam_1.code_m AND     dbo.budje_pishnahadi_daramad_show.code_t = sanad_jam_1.code_t AND dbo.budje_pishnahadi_daramad_show.code_t2 = sanad_jam_1.code_t2 AND     dbo.budje_pishnahadi_daramad_show.code_a = sanad_jam_1.code_a AND dbo.budje_pishnahadi_daramad_show.code_sh = sanad_jam_1.code_sh AND    dbo.budje_pishnahadi_daramad_show.code_b = sanad_jam_1.code_b AND dbo.budje_pishnahadi_daramad_show.code_da = sanad_jam_1.code_da AND    dbo.budje_pishnahadi_daramad_show.code_dy = sanad_jam_1.code_dy AND  dbo.budje_pishnahadi_daramad_show.Id =@Id   WHERE        (dbo.budje_pishnahadi_daramad_show.Salmali = @sal) AND (dbo.budje_pishnahadi_daramad_show.code_g = '6') AND ( dbo.budje_pishnahadi_daramad_show.Id =@Id)
 GO
 

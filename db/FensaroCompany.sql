@@ -556,7 +556,7 @@ CREATE TABLE [dbo].[d_namevarde_d] (
 GO
 
 CREATE TABLE [dbo].[d_olgo_name] (
-    [code_kabar] numeric(18, 0) NULL
+    [code_kabar] numeric(18, 0) NOT NULL CONSTRAINT [DF_d_olgo_name_code_kabar] DEFAULT ((0))
 )
 GO
 
@@ -860,8 +860,8 @@ CREATE TABLE [dbo].[daryaft_daramad] (
     [code_m_daramad] int NULL,
     [code_t_daramad] int NULL,
     [code_t2_daramad] int NULL,
-    [salmali] int NULL,
     [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
     [code_gv_daramad] int NULL DEFAULT ((0)),
     [code_zv_daramad] int NULL DEFAULT ((0)),
     [code_a] char(10) NULL,
@@ -1728,9 +1728,9 @@ CREATE TABLE [dbo].[p_av_kosorat_khososiat] (
     [Sabt] bit NULL,
     [geyre_faal] bit NULL,
     [sal_etabar] int NULL,
+    [mah_etabar] int NULL,
     [moavage_sale_jari] int NULL,
     [moavage_na_pazir] int NULL,
-    [mah_etabar] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -1898,13 +1898,13 @@ CREATE TABLE [dbo].[p_av_moarefi_taahodat] (
     [parameter] nvarchar(50) NULL,
     [sort] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -2066,9 +2066,9 @@ CREATE TABLE [dbo].[p_av_taahodat_khososiat] (
     [Sabt] bit NULL,
     [geyre_faal] bit NULL,
     [sal_etabar] int NULL,
+    [mah_etabar] int NULL,
     [moavage_sale_jari] int NULL,
     [moavage_na_pazir] int NULL,
-    [mah_etabar] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -2316,7 +2316,7 @@ CREATE TABLE [dbo].[p_ep_Bank] (
     [Pasandaz] nvarchar(50) NULL,
     [NoeHesab] nvarchar(50) NULL,
     [ShSheba] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -2374,7 +2374,7 @@ CREATE TABLE [dbo].[p_ep_bime_sarbarg] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3034,13 +3034,13 @@ CREATE TABLE [dbo].[p_kosorat_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3255,13 +3255,13 @@ CREATE TABLE [dbo].[p_mazaya_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3526,13 +3526,13 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_hesab] (
     [code_k] int NULL,
     [code_g] int NULL,
     [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [code_v1] nvarchar(50) NULL,
-    [code_v2] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
     [code_m3] int NULL DEFAULT ((0))
@@ -3558,12 +3558,12 @@ CREATE TABLE [dbo].[p_tagvim_datagrid] (
 GO
 
 CREATE TABLE [dbo].[p_tagvim_rooz] (
-    [date_rooz] nvarchar(10) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [name_tatili] nvarchar(200) NULL,
     [salmali] int NULL,
+    [code_estekhdam] nvarchar(50) NULL,
     [mah] int NULL,
+    [date_rooz] nvarchar(10) NULL,
     [rooz] nvarchar(50) NULL,
+    [name_tatili] nvarchar(200) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -3686,7 +3686,10 @@ CREATE TABLE [dbo].[pardakht2] (
     [salmali] int NULL,
     [code_d] int NULL DEFAULT ((0)),
     [r] int NULL,
-    [shomare_parvand] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
     [code_g_h_a] int NULL DEFAULT ((0)),
     [code_k_h_a] nvarchar(50) NULL,
     [code_m_h_a] nvarchar(50) NULL,
@@ -3701,27 +3704,7 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_t2_t_a] nvarchar(50) NULL,
     [code_gv_t_a] nvarchar(50) NULL,
     [code_zv_t_a] nvarchar(50) NULL,
-    [code_m1_t_a] nvarchar(50) NULL,
-    [code_m2_t_a] nvarchar(50) NULL,
-    [code_m3_t_a] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [noe] smallint NULL DEFAULT ((0)),
-    [vaziat] nvarchar(50) NULL,
-    [vaziat_farsi] nvarchar(50) NULL,
-    [code_bank_shobe] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_bank] nvarchar(50) NULL,
-    [name_bank] nvarchar(200) NULL,
-    [code_chek] nvarchar(50) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
-    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [shomare_parvand] nvarchar(50) NULL,
     [noe_chek] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
     [flag] bit NULL DEFAULT ((0)),
@@ -3730,22 +3713,39 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_m_bank] nvarchar(50) NULL,
     [code_t_bank] nvarchar(50) NULL,
     [code_t2_bank] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
     [salmali_aval] nvarchar(50) NULL,
     [saheb_chek] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
     [IdNagde] int NULL DEFAULT ((0)),
     [date_daryaft] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
     [SharhChek] nvarchar(500) NULL,
     [m1] int NULL DEFAULT ((0)),
     [m2] int NULL DEFAULT ((0)),
     [m3] int NULL DEFAULT ((0)),
+    [code_bank_shobe] nvarchar(50) NULL,
     [code_m1_h_a] nvarchar(50) NULL,
     [code_m2_h_a] nvarchar(50) NULL,
     [code_m3_h_a] nvarchar(50) NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
+    [code_m1_t_a] nvarchar(50) NULL,
+    [code_m2_t_a] nvarchar(50) NULL,
+    [code_m3_t_a] nvarchar(50) NULL,
     [darvach] nvarchar(150) NULL,
     [vaziatghabl] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [mab_chek] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
@@ -3796,7 +3796,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3807,13 +3807,13 @@ CREATE TABLE [dbo].[pardakht_daramad] (
     [code_m_daramad] nvarchar(50) NULL,
     [code_t_daramad] nvarchar(50) NULL,
     [code_t2_daramad] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL,
+    [salmali] int NULL,
     [code_gv_daramad] int NULL,
     [code_zv_daramad] int NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [mablag_chek] numeric(15, 0) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
@@ -4146,20 +4146,20 @@ CREATE TABLE [dbo].[Sanad2Del] (
 GO
 
 CREATE TABLE [dbo].[Sanad2Delmarkazhazine] (
-    [code_s] int NULL,
     [salmali] int NULL,
-    [code_goroh] int NULL,
-    [code_zirgoroh] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [Mab] numeric(18, 0) NULL,
+    [code_s] int NULL,
     [r] int NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
-    [code_b] char(10) NULL
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_goroh] int NULL,
+    [code_zirgoroh] int NULL,
+    [Mab] numeric(18, 0) NULL,
+    [code_m1] int NULL,
+    [code_m2] int NULL,
+    [code_m3] int NULL
 )
 GO
 
@@ -4178,6 +4178,20 @@ CREATE TABLE [dbo].[sanad2markazhazine] (
     [code_m1] int NULL,
     [code_m2] int NULL,
     [code_m3] int NULL
+)
+GO
+
+CREATE TABLE [dbo].[SanadDeleteSazman] (
+    [salmali] int NULL,
+    [code_s] int NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Code_SSazman] nvarchar(50) NULL,
+    [Code_sAsli] nvarchar(50) NULL,
+    [EditeSanad] nvarchar(50) NULL
 )
 GO
 
@@ -4219,7 +4233,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -4297,7 +4311,7 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [mv2] int NULL,
     [mv3] int NULL,
     [IdSanad] int NULL DEFAULT ((0)),
-    [id] nvarchar(50) NULL,
+    [id] nvarchar(50) IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0))
@@ -4593,7 +4607,7 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,
@@ -4619,12 +4633,16 @@ CREATE TABLE [dbo].[Table_AR_ZirBlok] (
 GO
 
 CREATE TABLE [dbo].[Table_Avarez_AmelName] (
-    [CodeForm] nvarchar(50) NULL
+    [id] int NULL,
+    [CodeForm] nvarchar(50) NULL,
+    [AmelName] nvarchar(200) NULL,
+    [ParameterName] nvarchar(200) NULL
 )
 GO
 
 CREATE TABLE [dbo].[Table_Avarez_FormName] (
-    [id] int NULL
+    [id] int NULL,
+    [NameForm] nvarchar(200) NULL
 )
 GO
 
@@ -4884,29 +4902,26 @@ GO
 
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [d_s_kh] nvarchar(50) NULL,
     [ramze] nvarchar(50) NULL,
-    [sal] int NULL,
+    [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [flag] bit NULL,
-    [kala] bit NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
     [shercat] nvarchar(50) NULL,
     [sal_mali] nvarchar(50) NULL,
     [anbar] nvarchar(50) NULL,
     [vahed] nvarchar(50) NULL,
+    [kala] bit NULL,
     [hasab] nvarchar(50) NULL,
     [tarif_karbar] nvarchar(50) NULL,
     [takhir_ramz] nvarchar(50) NULL,
+    [tahia_poshtiban] nvarchar(50) NULL,
+    [bazyabi_poshtiban] nvarchar(50) NULL,
     [bazkardan_gofl] nvarchar(50) NULL,
     [gabz_riali] nvarchar(50) NULL,
     [havale_riali] nvarchar(50) NULL,
     [entagal_anbar] nvarchar(50) NULL,
     [gabz_amval] nvarchar(50) NULL,
+    [havale_amval] nvarchar(50) NULL,
+    [forosh_amval] nvarchar(50) NULL,
     [mojode_aval] nvarchar(50) NULL,
     [kardaks] nvarchar(50) NULL,
     [gozaresh_anbardari] nvarchar(50) NULL,
@@ -4915,9 +4930,12 @@ CREATE TABLE [dbo].[vorod] (
     [mojode_a_d_a] nvarchar(50) NULL,
     [mojode_a_d_a_v] nvarchar(50) NULL,
     [entagalamval] nvarchar(50) NULL,
+    [flag] bit NULL,
     [DarkhastKar] nvarchar(50) NULL,
     [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL
+    [DarkhastKala] nvarchar(50) NULL,
+    [d_s_kh] nvarchar(50) NULL,
+    [sal] int NULL DEFAULT ((0))
 )
 GO
 
@@ -5142,25 +5160,6 @@ CREATE TABLE [dbo].[chek_avaldore_show] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[code_hasabvabaste] (
-    [code_groh] int NULL,
-    [code_m] int NULL,
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [name_h] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [code_h] char(20) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [gofl] int NULL
 )
 GO
 
@@ -5502,64 +5501,6 @@ CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
 )
 GO
 
-CREATE TABLE [dbo].[serch_hasab_tafrig_tafzel] (
-    [salmali] int NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [name_k] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_m] nvarchar(200) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_t2] int NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL
-)
-GO
-
-CREATE TABLE [dbo].[serch_hasab_vabaste] (
-    [code_m1] int NULL,
-    [code_m2] int NULL,
-    [code_m3] int NULL,
-    [code_zirgroh] int NULL,
-    [code_groh] int NULL,
-    [code_t2] int NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [code_a] char(10) NULL,
-    [salmali] int NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_hv] nvarchar(50) NULL,
-    [name_hv] nvarchar(200) NULL,
-    [name_g] nvarchar(200) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [code_h_t2] nvarchar(50) NULL,
-    [name_t2] nvarchar(200) NULL,
-    [name_groh] nvarchar(200) NULL,
-    [name_zirgroh] nvarchar(200) NULL,
-    [code_h] char(20) NULL
-)
-GO
-
 CREATE TABLE [dbo].[shahr_maliat] (
     [name_ostan] nvarchar(200) NULL,
     [name_shahr] nvarchar(200) NULL
@@ -5613,80 +5554,45 @@ CREATE TABLE [dbo].[View_Khanevae_Adavat] (
 )
 GO
 
-CREATE TABLE [dbo].[View_Khanevar] (
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Sarparast] int NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
-GO
+-- Views the code reads but never creates or writes, written from their callers where the
+-- code does not: a view over the table it shows (b) with the further columns the callers read.
 
 CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show]  AS  SELECT DISTINCT   CASE WHEN budje_baravard_eatabarat_jari_show_edari.salmali IS NOT NULL  THEN budje_baravard_eatabarat_jari_show_edari.salmali ELSE budje_baravard_eatabarat_jari_show_rostaye.salmali END AS salmali,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_a IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_a ELSE budje_baravard_eatabarat_jari_show_rostaye.code_a END AS code_a,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_sh IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_sh ELSE budje_baravard_eatabarat_jari_show_rostaye.code_sh END AS code_sh,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_b IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_b ELSE budje_baravard_eatabarat_jari_show_rostaye.code_b END AS code_b,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_da IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_da ELSE budje_baravard_eatabarat_jari_show_rostaye.code_da END AS code_da,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_dy IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_dy ELSE budje_baravard_eatabarat_jari_show_rostaye.code_dy END AS code_dy,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_g IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_g ELSE budje_baravard_eatabarat_jari_show_rostaye.code_g END AS code_g,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_m IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_m ELSE budje_baravard_eatabarat_jari_show_rostaye.code_m END AS code_m,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_t ELSE budje_baravard_eatabarat_jari_show_rostaye.code_t END AS code_t,    CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_hm IS NOT NULL       THEN budje_baravard_eatabarat_jari_show_edari.code_hm ELSE budje_baravard_eatabarat_jari_show_rostaye.code_hm END AS code_hm,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_m IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.name_m ELSE budje_baravard_eatabarat_jari_show_rostaye.name_m END AS name_m,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_ht IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_ht ELSE budje_baravard_eatabarat_jari_show_rostaye.code_ht END AS code_ht,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.name_t ELSE budje_baravard_eatabarat_jari_show_rostaye.name_t END AS name_t, budje_baravard_eatabarat_jari_show_edari.mab_pishnadi_e,       budje_baravard_eatabarat_jari_show_edari.mab_mosavab_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_p_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_e,     budje_baravard_eatabarat_jari_show_rostaye.mab_pishnadi_r, budje_baravard_eatabarat_jari_show_rostaye.mab_mosavab_r, budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_p_r,        budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_r FROM            budje_baravard_eatabarat_jari_show_edari FULL OUTER JOIN  budje_baravard_eatabarat_jari_show_rostaye ON budje_baravard_eatabarat_jari_show_edari.code_t2 = budje_baravard_eatabarat_jari_show_rostaye.code_t2 AND    budje_baravard_eatabarat_jari_show_edari.code_g = budje_baravard_eatabarat_jari_show_rostaye.code_g AND      budje_baravard_eatabarat_jari_show_edari.code_m = budje_baravard_eatabarat_jari_show_rostaye.code_m AND       budje_baravard_eatabarat_jari_show_edari.code_t = budje_baravard_eatabarat_jari_show_rostaye.code_t AND     budje_baravard_eatabarat_jari_show_edari.salmali = budje_baravard_eatabarat_jari_show_rostaye.salmali AND      budje_baravard_eatabarat_jari_show_edari.code_a = budje_baravard_eatabarat_jari_show_rostaye.code_a AND      budje_baravard_eatabarat_jari_show_edari.code_sh = budje_baravard_eatabarat_jari_show_rostaye.code_sh AND    budje_baravard_eatabarat_jari_show_edari.code_b = budje_baravard_eatabarat_jari_show_rostaye.code_b AND     budje_baravard_eatabarat_jari_show_edari.code_da = budje_baravard_eatabarat_jari_show_rostaye.code_da AND     budje_baravard_eatabarat_jari_show_edari.code_dy = budje_baravard_eatabarat_jari_show_rostaye.code_dy
 GO
 
-CREATE  FUNCTION [dbo].[budje_pishnahadi_daramad_f_show](@code_sal_gabl int,@code_sal_magabl int,@sal int,@TagsimArgam int,@testmohasebe int ) RETURNS table as return (  SELECT     code_h_t2, name_t2, CASE WHEN mab_p_v_g_dore_gabl > ' 0'  or @testmohasebe ='0'  THEN mab_p_v_g_dore_gabl ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_dore_gabl , CASE WHEN mab_p_b_m_dore_gabl > ' 0' or @testmohasebe ='0'  THEN mab_p_b_m_dore_gabl ELSE (select mab_boje_m from budje_pishnahadi_daramad where  code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_b_m_dore_gabl , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_sa_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_sa_mabna_baravord , CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_noh_mabna_baravord , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0'  or @testmohasebe ='0' THEN mab_p_v_g_sa_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl   and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END+ CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END as sum_mab_p_v_g ,salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy , mab_boje_p, sahm_jari, mab_boje_m, sahm_jari_m, mab_boje_motamem, sahm_jarie_motamem FROM         dbo.budje_pishnahadi_daramad_show AS a)
+-- The code ALTERs this view at start once it has added ShMelli; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[moshakashat_chek_k] AS SELECT        sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.code_hd, hasab_kol.name_h, sanad2.dae_ch, sanad2.mab_bas, sanad2.vagh, sanad2.code_g,     sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_s, sanad2.r, sanad2.salmali, sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da,    sanad2.code_dy, sanad2.code_t2d, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh, zirgroh_vabaste.name_m, sanad2.code_goroh_d, sanad2.code_zirgoroh_d,     sanad2.Telephone, sanad2.Adres, sanad2.shomare, sanad2.ShomareSheba, sanad2.Nazadebank, NULL AS [ShMelli] FROM            sanad2 INNER JOIN   hasab_kol ON sanad2.salmali = hasab_kol.salmali AND sanad2.code_gd = hasab_kol.code_g AND sanad2.code_kd = hasab_kol.code_k AND sanad2.code_md = hasab_kol.code_m AND     sanad2.code_td = hasab_kol.code_t AND sanad2.code_a = hasab_kol.code_a AND sanad2.code_sh = hasab_kol.code_sh AND sanad2.code_b = hasab_kol.code_b AND    sanad2.code_da = hasab_kol.code_da AND sanad2.code_dy = hasab_kol.code_dy AND sanad2.code_t2d = hasab_kol.code_t2 LEFT OUTER JOIN  zirgroh_vabaste ON sanad2.code_zirgoroh_d = zirgroh_vabaste.code_m AND sanad2.code_goroh_d = zirgroh_vabaste.code_groh AND sanad2.code_dy = zirgroh_vabaste.code_dy AND      sanad2.code_da = zirgroh_vabaste.code_da AND sanad2.code_b = zirgroh_vabaste.code_b AND sanad2.code_sh = zirgroh_vabaste.code_sh AND    sanad2.code_a = zirgroh_vabaste.code_a AND sanad2.salmali = zirgroh_vabaste.salmali
 GO
 
-CREATE  VIEW   budje_pishnahadi_daramad_show AS SELECT      serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,        serch_hasab.code_h_t2, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy,    budje_pishnahadi_daramad_1.mab_p_v_g_dore_gabl, budje_pishnahadi_daramad_1.mab_p_b_m_dore_gabl, budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord,          budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord, budje_pishnahadi_daramad_1.mab_boje_p, budje_pishnahadi_daramad_1.sahm_jari,         budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord + budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord AS sum_mab_p_v_g, budje_pishnahadi_daramad_1.mab_boje_m,         budje_pishnahadi_daramad_1.sahm_jari_m, budje_pishnahadi_daramad_1.mab_boje_motamem, budje_pishnahadi_daramad_1.sahm_jarie_motamem, budje_pishnahadi_daramad_1.mab_boje_motamem_p,        budje_pishnahadi_daramad_1.sahm_jarie_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,       serch_hasab.name_t,  budje_pishnahadi_daramad_1.MR5     FROM          budje_pishnahadi_daramad AS budje_pishnahadi_daramad_1 RIGHT OUTER JOIN       serch_hasab ON budje_pishnahadi_daramad_1.salmali = serch_hasab.salmali AND budje_pishnahadi_daramad_1.code_g = serch_hasab.code_g AND      budje_pishnahadi_daramad_1.code_k = serch_hasab.code_k AND budje_pishnahadi_daramad_1.code_m = serch_hasab.code_m AND       budje_pishnahadi_daramad_1.code_t = serch_hasab.code_t AND budje_pishnahadi_daramad_1.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_daramad_1.code_a = serch_hasab.code_a AND budje_pishnahadi_daramad_1.code_sh = serch_hasab.code_sh AND     budje_pishnahadi_daramad_1.code_b = serch_hasab.code_b AND budje_pishnahadi_daramad_1.code_da = serch_hasab.code_da AND         budje_pishnahadi_daramad_1.code_dy = serch_hasab.code_dy WHERE        (serch_hasab.code_g = '7') AND (serch_hasab.code_t2 > 0)
+-- The code ALTERs this view at start once it has added PayanKar, refahi; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[p_As_Pardakht_Hogog_Mohasebe] AS SELECT        p_As_Pardakht_Hogog.code_p, p_As_Pardakht_Hogog_sarbarg.sal AS sal_jari, p_As_Pardakht_Hogog_sarbarg.mah AS mah_jari,    p_As_Pardakht_Hogog.mabalg_joze + p_As_Pardakht_Hogog.azafekari + p_As_Pardakht_Hogog.mamoriat + p_As_Pardakht_Hogog.jime + p_As_Pardakht_Hogog.eidi + NULL+ NULL AS magdar,     p_As_Pardakht_Hogog_sarbarg.code_a, p_As_Pardakht_Hogog_sarbarg.code_sh, p_As_Pardakht_Hogog_sarbarg.code_b, p_As_Pardakht_Hogog_sarbarg.code_da,    p_As_Pardakht_Hogog_sarbarg.code_dy, p_As_Pardakht_Hogog_sarbarg.code, p_As_Pardakht_Hogog_sarbarg.salmali, p_As_Pardakht_Hogog.mabalg_joze,     p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi FROM            p_As_Pardakht_Hogog INNER JOIN  p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND    p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND      p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND   p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy
 GO
 
-CREATE  VIEW  budje_pishnahadi_hazinejari_show AS SELECT        serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,       serch_hasab.code_h_t2 AS code_h, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy, '0' AS g_fahal,          budje_pishnahadi_hazinejari.tadad_g_salmagabl, budje_pishnahadi_hazinejari.mab_g_salmagabl, budje_pishnahadi_hazinejari.tadad_mosavab_salgab,          budje_pishnahadi_hazinejari.mab_mosavab_salgabl, budje_pishnahadi_hazinejari.tadad_pishnadi, budje_pishnahadi_hazinejari.mab_pishnadi, budje_pishnahadi_hazinejari.tadad_mosavab,       budje_pishnahadi_hazinejari.mab_mosavab, budje_pishnahadi_hazinejari.tadad_motamem, budje_pishnahadi_hazinejari.mab_motamem, budje_pishnahadi_hazinejari.tadad_motamem_p,          budje_pishnahadi_hazinejari.mab_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,      serch_hasab.name_t FROM            budje_pishnahadi_hazinejari RIGHT OUTER JOIN         serch_hasab ON budje_pishnahadi_hazinejari.code_dy = serch_hasab.code_dy AND budje_pishnahadi_hazinejari.code_da = serch_hasab.code_da AND        budje_pishnahadi_hazinejari.code_b = serch_hasab.code_b AND budje_pishnahadi_hazinejari.code_sh = serch_hasab.code_sh AND        budje_pishnahadi_hazinejari.code_a = serch_hasab.code_a AND budje_pishnahadi_hazinejari.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_hazinejari.code_t = serch_hasab.code_t AND budje_pishnahadi_hazinejari.code_m = serch_hasab.code_m AND   budje_pishnahadi_hazinejari.code_k = serch_hasab.code_k AND budje_pishnahadi_hazinejari.code_g = serch_hasab.code_g AND        budje_pishnahadi_hazinejari.salmali = serch_hasab.salmali WHERE        (serch_hasab.code_g = '8') AND (serch_hasab.code_k = 1 OR       serch_hasab.code_k = 2) AND (serch_hasab.code_t2 > 0)
+-- The code ALTERs this view at start once it has added PayanKar, PayanKarn, azafekarin, bime, eidin, jimen, mabalg_jozen, maliyat, mamoriatn, refahi; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, NULL AS [bime] , NULL AS [maliyat], NULL AS [azafekarin], NULL AS [mamoriatn], NULL AS [jimen], NULL AS [eidin],NULL AS [mabalg_jozen], p_etlate_persnel.code_mali,NULL AS [PayanKar],NULL AS [PayanKarn] , NULL AS [refahi]    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
 GO
 
-CREATE VIEW [dbo].[daryaft_show_kol] AS SELECT        daryaft2.salmali, daryaft2.code_d, isnull( daryaft1.date ,daryaft2.date_daryaft) as date, daryaft1.sharh, daryaft1.sanad, daryaft1.falag, daryaft2.r, daryaft1.nagde, daryaft1.code_g_daryaftkonande,                          daryaft1.code_k_daryaftkonande, daryaft1.code_m_daryaftkonande, daryaft1.code_t_daryaftkonande, daryaft1.code_t2_daryaftkonande, daryaft1.code_gv_daryaftkonande,                          daryaft1.code_zv_daryaftkonande, daryaft1.code_g_daramad, daryaft1.code_k_daramad, daryaft1.code_m_daramad, daryaft1.code_t_daramad, daryaft1.code_t2_daramad,                          daryaft1.code_gv_daramad, daryaft1.code_zv_daramad, daryaft1.mablag_nagd, daryaft1.sh_phish, daryaft2.mablag_chek, daryaft2.sh_chek, daryaft2.date_chek, daryaft2.sh_jari,                          daryaft2.code_bank_shobe, nagde_vagozari_bank_max.code_g_daramad AS code_g_daramad_r, nagde_vagozari_bank_max.code_k_daramad AS code_k_daramad_r,                          nagde_vagozari_bank_max.code_m_daramad AS code_m_daramad_r, nagde_vagozari_bank_max.code_t_daramad AS code_t_daramad_r, nagde_vagozari_bank_max.code_t2_daramad AS code_t2_daramad_r,                          daryaft2.code_g_h_a, daryaft2.code_k_h_a, daryaft2.code_m_h_a, daryaft2.code_t_h_a, daryaft2.code_t2_h_a, daryaft2.code_gv_h_a, daryaft2.code_zv_h_a, daryaft2.code_g_t_a,                          daryaft2.code_k_t_a, daryaft2.code_m_t_a, daryaft2.code_t_t_a, daryaft2.code_t2_t_a, daryaft2.code_gv_t_a, daryaft2.code_zv_t_a, daryaft2.shomare_parvand,                         CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_daramad, nagde_vagozari_bank_max.code_h_daramd AS code_h_daramad_r,                          nagde_vagozari_bank_max.name_h_daramad AS name_h_daramad_r, code_hasab_3.code_h AS code_h_h_a, code_hasab_3.name_m AS name_h_h_a, CAST(zirgroh_vabaste_2.code_groh AS nvarchar(10))                          + CAST(zirgroh_vabaste_2.code_m AS nvarchar(10)) AS code_h_zv_h_a, zirgroh_vabaste_2.name_m AS name_h_zv_h_a, code_hasab_4.code_h AS code_h_t_a, code_hasab_4.name_m AS name_h_t_a,                          CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_t_a, zirgroh_vabaste_3.name_m AS name_h_zv_t_a, daryaft2.noe_chek,                           shobe_show.name_b + N' - ' + shobe_show.name AS name_bank_shobe, daryaft1.shomare_parvand1, daryaft2.id, daryaft2.noe, daryaft2.saheb_chek,                          nagde_vagozari_bank_max.code_g_bankr AS code_g_bank, nagde_vagozari_bank_max.code_k_bankr AS code_k_bank, nagde_vagozari_bank_max.code_m_bankr AS code_m_bank,                           nagde_vagozari_bank_max.code_t_bankr AS code_t_bank, nagde_vagozari_bank_max.code_t2_bankr AS code_t2_bank, daryaft2.vaziat, daryaft2.vaziat_farsi, daryaft2tarikhtagir_show_max.datetavafogi,                           nagde_vagozari_bank_max.code_h_bank, nagde_vagozari_bank_max.name_h_bank, daryaft2.salmali_aval, daryaft2.IdNagde, daryaft2.sabt, daryaft2.flag, daryaft2.date_daryaft,                          CASE WHEN nagde_vagozari_bank_max.id_r IS NOT NULL THEN nagde_vagozari_bank_max.id_r ELSE 0 END AS id_r, nagde_vagozari_bank_max.code_gv_daramad AS code_gv_daramad_r,                          nagde_vagozari_bank_max.code_zv_daramad AS code_zv_daramad_r, daryaft2.code_a, daryaft2.code_sh, daryaft2.code_b, daryaft2.code_da, daryaft2.code_dy, daryaft2.SharhChek,                           daryaft2.noe_chekA, daryaft2.IdKh, daryaft2.IdDa, daryaft2.IdVo, daryaft2.IdNe   FROM            daryaft1 RIGHT OUTER JOIN                         daryaft2 ON daryaft1.code_dy = daryaft2.code_dy AND daryaft1.code_da = daryaft2.code_da AND daryaft1.code_b = daryaft2.code_b AND daryaft1.code_sh = daryaft2.code_sh AND                         daryaft1.code_a = daryaft2.code_a AND daryaft1.salmali = daryaft2.salmali AND daryaft1.code_d = daryaft2.code_d LEFT OUTER JOIN                         zirgroh_vabaste AS zirgroh_vabaste_2 ON daryaft2.code_dy = zirgroh_vabaste_2.code_dy AND daryaft2.code_da = zirgroh_vabaste_2.code_da AND daryaft2.code_b = zirgroh_vabaste_2.code_b AND                          daryaft2.code_sh = zirgroh_vabaste_2.code_sh AND daryaft2.code_a = zirgroh_vabaste_2.code_a AND daryaft2.salmali = zirgroh_vabaste_2.salmali AND                         daryaft2.code_gv_h_a = zirgroh_vabaste_2.code_groh AND daryaft2.code_zv_h_a = zirgroh_vabaste_2.code_m LEFT OUTER JOIN                        code_hasab AS code_hasab_3 ON daryaft2.code_dy = code_hasab_3.code_dy AND daryaft2.code_da = code_hasab_3.code_da AND daryaft2.code_b = code_hasab_3.code_b AND                         daryaft2.code_sh = code_hasab_3.code_sh AND daryaft2.code_a = code_hasab_3.code_a AND daryaft2.salmali = code_hasab_3.salmali AND daryaft2.code_g_h_a = code_hasab_3.code_g AND                        daryaft2.code_k_h_a = code_hasab_3.code_k AND daryaft2.code_m_h_a = code_hasab_3.code_m AND daryaft2.code_t_h_a = code_hasab_3.code_t AND                         daryaft2.code_t2_h_a = code_hasab_3.code_t2 LEFT OUTER JOIN                         daryaft2tarikhtagir_show_max ON daryaft2.code_dy = daryaft2tarikhtagir_show_max.code_dy AND daryaft2.code_da = daryaft2tarikhtagir_show_max.code_da AND                         daryaft2.code_b = daryaft2tarikhtagir_show_max.code_b AND daryaft2.code_sh = daryaft2tarikhtagir_show_max.code_sh AND daryaft2.code_a = daryaft2tarikhtagir_show_max.code_a AND                         daryaft2.id = daryaft2tarikhtagir_show_max.id AND daryaft2.salmali = daryaft2tarikhtagir_show_max.salmali AND daryaft2.code_d = daryaft2tarikhtagir_show_max.code_d LEFT OUTER JOIN                         nagde_vagozari_bank_max ON daryaft2.code_dy = nagde_vagozari_bank_max.code_dy AND daryaft2.code_da = nagde_vagozari_bank_max.code_da AND                          daryaft2.code_b = nagde_vagozari_bank_max.code_b AND daryaft2.code_sh = nagde_vagozari_bank_max.code_sh AND daryaft2.code_a = nagde_vagozari_bank_max.code_a AND                          daryaft2.IdNagde = nagde_vagozari_bank_max.id_r AND daryaft2.salmali = nagde_vagozari_bank_max.salmali AND daryaft2.id = nagde_vagozari_bank_max.id LEFT OUTER JOIN                        code_hasab AS code_hasab_4 ON daryaft2.code_dy = code_hasab_4.code_dy AND daryaft2.code_da = code_hasab_4.code_da AND daryaft2.code_b = code_hasab_4.code_b AND                         daryaft2.code_sh = code_hasab_4.code_sh AND daryaft2.code_a = code_hasab_4.code_a AND daryaft2.code_t2_t_a = code_hasab_4.code_t2 AND daryaft2.code_t_t_a = code_hasab_4.code_t AND                        daryaft2.code_m_t_a = code_hasab_4.code_m AND daryaft2.code_k_t_a = code_hasab_4.code_k AND daryaft2.code_g_t_a = code_hasab_4.code_g AND                        daryaft2.salmali = code_hasab_4.salmali LEFT OUTER JOIN                       code_hasab ON daryaft2.code_dy = code_hasab.code_dy AND daryaft2.code_da = code_hasab.code_da AND daryaft2.code_b = code_hasab.code_b AND                        daryaft2.code_sh = code_hasab.code_sh AND daryaft2.code_a = code_hasab.code_a AND daryaft2.salmali = code_hasab.salmali AND daryaft2.code_t2_bank = code_hasab.code_t2 AND                        daryaft2.code_t_bank = code_hasab.code_t AND daryaft2.code_m_bank = code_hasab.code_m AND daryaft2.code_k_bank = code_hasab.code_k AND                        daryaft2.code_g_bank = code_hasab.code_g LEFT OUTER JOIN                       zirgroh_vabaste AS zirgroh_vabaste_3 ON daryaft2.code_dy = zirgroh_vabaste_3.code_dy AND daryaft2.code_da = zirgroh_vabaste_3.code_da AND daryaft2.code_b = zirgroh_vabaste_3.code_b AND                         daryaft2.code_sh = zirgroh_vabaste_3.code_sh AND daryaft2.code_a = zirgroh_vabaste_3.code_a AND daryaft2.code_zv_t_a = zirgroh_vabaste_3.code_m AND                         daryaft2.code_gv_t_a = zirgroh_vabaste_3.code_groh AND daryaft2.salmali = zirgroh_vabaste_3.salmali FULL OUTER JOIN                        shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND                         daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code  WHERE        (daryaft2.r > '0') AND (daryaft2.r IS NOT NULL)
+-- The code ALTERs this view at start once it has added ChEstekhdamDaem, Tabage, sanavatmah, sanavatroz, sanavatsal; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, NULL AS [sanavatsal] , NULL AS [sanavatmah], NULL AS [sanavatroz] ,NULL AS [Tabage],NULL AS [ChEstekhdamDaem],dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
 GO
 
-CREATE VIEW [dbo].[moshakashat_chek_k] AS SELECT        sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.code_hd, hasab_kol.name_h, sanad2.dae_ch, sanad2.mab_bas, sanad2.vagh, sanad2.code_g,     sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_s, sanad2.r, sanad2.salmali, sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da,    sanad2.code_dy, sanad2.code_t2d, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh, zirgroh_vabaste.name_m, sanad2.code_goroh_d, sanad2.code_zirgoroh_d,     sanad2.Telephone, sanad2.Adres, sanad2.shomare, sanad2.ShomareSheba, sanad2.Nazadebank, sanad2.ShMelli FROM            sanad2 INNER JOIN   hasab_kol ON sanad2.salmali = hasab_kol.salmali AND sanad2.code_gd = hasab_kol.code_g AND sanad2.code_kd = hasab_kol.code_k AND sanad2.code_md = hasab_kol.code_m AND     sanad2.code_td = hasab_kol.code_t AND sanad2.code_a = hasab_kol.code_a AND sanad2.code_sh = hasab_kol.code_sh AND sanad2.code_b = hasab_kol.code_b AND    sanad2.code_da = hasab_kol.code_da AND sanad2.code_dy = hasab_kol.code_dy AND sanad2.code_t2d = hasab_kol.code_t2 LEFT OUTER JOIN  zirgroh_vabaste ON sanad2.code_zirgoroh_d = zirgroh_vabaste.code_m AND sanad2.code_goroh_d = zirgroh_vabaste.code_groh AND sanad2.code_dy = zirgroh_vabaste.code_dy AND      sanad2.code_da = zirgroh_vabaste.code_da AND sanad2.code_b = zirgroh_vabaste.code_b AND sanad2.code_sh = zirgroh_vabaste.code_sh AND    sanad2.code_a = zirgroh_vabaste.code_a AND sanad2.salmali = zirgroh_vabaste.salmali
+-- The code ALTERs this view at start once it has added code; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[p_poste_sazemani_show] AS SELECT        dbo.p_poste_sazemani.code_post, dbo.p_poste_sazemani.id, dbo.p_poste_sazemani.parentId, dbo.p_poste_sazemani.sath, dbo.p_poste_sazemani.name_post, dbo.p_poste_sazemani.id_vahed,                          dbo.p_vahed_sazemani.nod_name AS name_vahed, dbo.p_poste_sazemani.sharh, dbo.p_poste_sazemani.code_a, dbo.p_poste_sazemani.code_sh, dbo.p_poste_sazemani.code_b,                           dbo.p_poste_sazemani.code_da, dbo.p_poste_sazemani.code_dy, NULL AS [code]  FROM            dbo.p_poste_sazemani LEFT OUTER JOIN                         dbo.p_vahed_sazemani ON dbo.p_poste_sazemani.code_dy = dbo.p_vahed_sazemani.code_dy AND dbo.p_poste_sazemani.code_da = dbo.p_vahed_sazemani.code_da AND                          dbo.p_poste_sazemani.code_b = dbo.p_vahed_sazemani.code_b AND dbo.p_poste_sazemani.code_sh = dbo.p_vahed_sazemani.code_sh AND                         dbo.p_poste_sazemani.code_a = dbo.p_vahed_sazemani.code_a AND dbo.p_poste_sazemani.id_vahed = dbo.p_vahed_sazemani.id
 GO
 
-CREATE VIEW [dbo].[p_As_Pardakht_Hogog_Mohasebe] AS SELECT        p_As_Pardakht_Hogog.code_p, p_As_Pardakht_Hogog_sarbarg.sal AS sal_jari, p_As_Pardakht_Hogog_sarbarg.mah AS mah_jari,    p_As_Pardakht_Hogog.mabalg_joze + p_As_Pardakht_Hogog.azafekari + p_As_Pardakht_Hogog.mamoriat + p_As_Pardakht_Hogog.jime + p_As_Pardakht_Hogog.eidi + dbo.p_As_Pardakht_Hogog.refahi+ dbo.p_As_Pardakht_Hogog.PayanKar AS magdar,     p_As_Pardakht_Hogog_sarbarg.code_a, p_As_Pardakht_Hogog_sarbarg.code_sh, p_As_Pardakht_Hogog_sarbarg.code_b, p_As_Pardakht_Hogog_sarbarg.code_da,    p_As_Pardakht_Hogog_sarbarg.code_dy, p_As_Pardakht_Hogog_sarbarg.code, p_As_Pardakht_Hogog_sarbarg.salmali, p_As_Pardakht_Hogog.mabalg_joze,     p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi FROM            p_As_Pardakht_Hogog INNER JOIN  p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND    p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND      p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND   p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy
+-- The code ALTERs this view at start once it has added KilidKhososi, KilidOmomi, NameLatin, ShenaseMaliyati, sh_egtasadi; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[show_dehyari]  AS  SELECT   dehyari.code_a, astan.name_a, dehyari.code_sh, shahrastan.name_sh, dehyari.code_b, bakhsh.name_b,  dehyari.code_da, dahastan.name_da, dehyari.code_dy, dehyari.name_dy, dehyari.code_posty, dehyari.tel, dehyari.fax,   dehyari.adress, dehyari.arm, dehyari.codeing_p, dehyari.sabt,dehyari.Daraje,dehyari.Groh,Jamiyat,Kanevar        , dehyari.Bostan, dehyari.AtashNeshani, dehyari.GameZobale, dehyari.HamleZpbale, dehyari.GolzarShohada, dehyari.Aramestan, dehyari.Gasalkhane, dehyari.Email,NULL AS [NameLatin],NULL AS [ShenaseMaliyati],NULL AS [KilidKhososi],NULL AS [sh_egtasadi],NULL AS [KilidOmomi]  FROM       dehyari INNER JOIN  astan ON dehyari.code_a = astan.code_a INNER JOIN  shahrastan ON dehyari.code_a = shahrastan.code_a AND dehyari.code_sh = shahrastan.code_sh INNER JOIN   bakhsh ON dehyari.code_a = bakhsh.code_a AND dehyari.code_sh = bakhsh.code_sh AND     dehyari.code_b = bakhsh.code_b INNER JOIN   dahastan ON dehyari.code_a = dahastan.code_a AND dehyari.code_sh = dahastan.code_sh AND    dehyari.code_b = dahastan.code_b AND dehyari.code_da = dahastan.code_da
 GO
 
-CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, p_As_Pardakht_Hogog.Bime , p_As_Pardakht_Hogog.Maliyat, p_As_Pardakht_Hogog.azafekarin, p_As_Pardakht_Hogog.mamoriatn, p_As_Pardakht_Hogog.jimen, p_As_Pardakht_Hogog.eidin,p_As_Pardakht_Hogog.mabalg_jozen, p_etlate_persnel.code_mali,p_As_Pardakht_Hogog.PayanKar,p_As_Pardakht_Hogog.PayanKarn , p_As_Pardakht_Hogog.refahi    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
-GO
-
-CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, dbo.p_Ev_Ahkam_Moshakhasat.sanavatsal , dbo.p_Ev_Ahkam_Moshakhasat.sanavatmah, dbo.p_Ev_Ahkam_Moshakhasat.sanavatroz ,dbo.p_Ev_Ahkam_Moshakhasat.Tabage,dbo.p_Ev_Ahkam_Moshakhasat.ChEstekhdamDaem,dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
-GO
-
-CREATE VIEW p_M_Mohasebe_HoGOgShowKoli AS SELECT        code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, '1' AS Expr1, '0' AS s1, '0' AS s2, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_HoGOg WHERE        (name_amalkar <> N'معوقه') UNION SELECT        code_estakhdam, sal_moaser, mah_moaser, code_p, name_amalkar, magdar, noe_amalkar, '2' AS Noe, sal_jari, mah_jari, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_Moavage_sanad_hoGOg WHERE        (name_amalkar <> N'خالص پرداختی') AND (name_amalkar <> N'معوقه') AND (name_amalkar <> N'مشمول بیمه') AND (name_amalkar <> N'مشمول مالیات') AND     (name_amalkar <> N'بیمه تامین اجتماعی سهم کارفرما') AND (name_amalkar <> N'بیمه خدمات درمانی سهم کار فرما')  AND (name_amalkar <> N'کارکرد موثر') AND (name_amalkar <> N'بیمه بیکاری') AND (name_amalkar <> N'بیمه بازنشستگی سهم کار فرما') AND (name_amalkar <> N'مشمول بازنشستگی') and   (name_amalkar <> N'معوقه مالیات')
-GO
-
-CREATE VIEW [dbo].[p_poste_sazemani_show] AS SELECT        dbo.p_poste_sazemani.code_post, dbo.p_poste_sazemani.id, dbo.p_poste_sazemani.parentId, dbo.p_poste_sazemani.sath, dbo.p_poste_sazemani.name_post, dbo.p_poste_sazemani.id_vahed,                          dbo.p_vahed_sazemani.nod_name AS name_vahed, dbo.p_poste_sazemani.sharh, dbo.p_poste_sazemani.code_a, dbo.p_poste_sazemani.code_sh, dbo.p_poste_sazemani.code_b,                           dbo.p_poste_sazemani.code_da, dbo.p_poste_sazemani.code_dy, dbo.p_poste_sazemani.code  FROM            dbo.p_poste_sazemani LEFT OUTER JOIN                         dbo.p_vahed_sazemani ON dbo.p_poste_sazemani.code_dy = dbo.p_vahed_sazemani.code_dy AND dbo.p_poste_sazemani.code_da = dbo.p_vahed_sazemani.code_da AND                          dbo.p_poste_sazemani.code_b = dbo.p_vahed_sazemani.code_b AND dbo.p_poste_sazemani.code_sh = dbo.p_vahed_sazemani.code_sh AND                         dbo.p_poste_sazemani.code_a = dbo.p_vahed_sazemani.code_a AND dbo.p_poste_sazemani.id_vahed = dbo.p_vahed_sazemani.id
-GO
-
-CREATE FUNCTION [dbo].[personel_motabar_mahane](@date_shoro  char(10) ,@dat_payan char(10) )   RETURNS table  as  return (  SELECT        code_p,(select top(1) name_p + ' ' + family_p  from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy    ) as name_k, olaviat,code_estakhdam code_estekhdam, sh_hokm,(select top(1) name_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as name_p,(select top(1) family_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as family_p, date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy  FROM            dbo.p_Ev_Ahkam_Moshakhasat as p_Ev_Ahkam_Moshakhasat_show where  code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as a where    p_Ev_Ahkam_Moshakhasat_show.code_a=a.code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=a.code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=a.code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=a.code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=a.code_dy and   a.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and a.vaziat=N'پایان خدمت' and   a.date_ejra<=@date_shoro and (a.date_atabar>=@dat_payan or a.date_atabar = '' or a.date_atabar is null) and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy )  and code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as c where  p_Ev_Ahkam_Moshakhasat_show.code_p=c.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and (c.vaziat=N'مرخصی پزشکی' or c.vaziat=N'مرخصی بدون حقوق')  and c.date_ejra<= @date_shoro and c.code_p not in ( select code_p from p_Ev_Ahkam_Moshakhasat_show as d where  c.code_p=d.code_p  and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and d.vaziat=N'برگشت از مرخصی'and   d.date_ejra<=@dat_payan and d.olaviat>c.olaviat ) )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan  and   ol.date_sodor<=@dat_payan  )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan and   ol.date_sodor<=@dat_payan and (ol.date_atabar>=@date_shoro  or ol.date_atabar = '' or ol.date_atabar is null))  and code_p  in (select code_p from p_etlate_persnel_show as ep where    g_fal<>'1' and    ep.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy   ) )
-GO
-
-CREATE VIEW [dbo].[print_nagdevagozarii_show]  AS SELECT        nagde_vagozari_daryafty1.code_gb as code_g_bankr, nagde_vagozari_daryafty1.code_kb as code_k_bankr, nagde_vagozari_daryafty1.code_mb as code_m_bankr, nagde_vagozari_daryafty1.code_tb as code_t_bankr,             nagde_vagozari_daryafty1.code_t2b as code_t2_bankr  , daryaft2.mablag_chek AS mablag_chek, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi AS date_chek,            daryaft2.sh_jari, zirgroh_vabaste.name_m AS namevabaste, daryaft2.id, shobe_show.name_k AS name_bank_shobe, nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code,             code_hasab.name_m AS name_bank_jari, CASE WHEN moshakhasat_bank.format_chap_chek IS NOT NULL THEN moshakhasat_bank.format_chap_chek ELSE '-1' END AS format_chap_chek,             nagde_vagozari_daryafty2.code_a, nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy,          daryaft2.SharhChek, zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel FROM            zirgroh_vabaste_Address RIGHT OUTER JOIN               zirgroh_vabaste ON zirgroh_vabaste_Address.code_dy = zirgroh_vabaste.code_dy AND zirgroh_vabaste_Address.code_da = zirgroh_vabaste.code_da AND         zirgroh_vabaste_Address.code_b = zirgroh_vabaste.code_b AND zirgroh_vabaste_Address.code_sh = zirgroh_vabaste.code_sh AND zirgroh_vabaste_Address.code_a = zirgroh_vabaste.code_a AND              zirgroh_vabaste_Address.salmali = zirgroh_vabaste.salmali AND zirgroh_vabaste_Address.code_m = zirgroh_vabaste.code_m AND           zirgroh_vabaste_Address.code_groh = zirgroh_vabaste.code_groh RIGHT OUTER JOIN             code_hasab INNER JOIN             nagde_vagozari_daryafty1 ON code_hasab.salmali = nagde_vagozari_daryafty1.salmali AND code_hasab.code_g = nagde_vagozari_daryafty1.code_gb AND                 code_hasab.code_k = nagde_vagozari_daryafty1.code_kb AND code_hasab.code_m = nagde_vagozari_daryafty1.code_mb AND                code_hasab.code_t = nagde_vagozari_daryafty1.code_tb AND code_hasab.code_t2 = nagde_vagozari_daryafty1.code_t2b AND             code_hasab.code_a = nagde_vagozari_daryafty1.code_a AND code_hasab.code_sh = nagde_vagozari_daryafty1.code_sh AND code_hasab.code_b = nagde_vagozari_daryafty1.code_b AND                code_hasab.code_da = nagde_vagozari_daryafty1.code_da AND code_hasab.code_dy = nagde_vagozari_daryafty1.code_dy RIGHT OUTER JOIN                   daryaft2tarikhtagir_show_max INNER JOIN             daryaft2 ON daryaft2tarikhtagir_show_max.id = daryaft2.id AND daryaft2tarikhtagir_show_max.salmali = daryaft2.salmali AND daryaft2tarikhtagir_show_max.code_d = daryaft2.code_d AND              daryaft2tarikhtagir_show_max.code_a = daryaft2.code_a AND daryaft2tarikhtagir_show_max.code_sh = daryaft2.code_sh AND daryaft2tarikhtagir_show_max.code_b = daryaft2.code_b AND                  daryaft2tarikhtagir_show_max.code_da = daryaft2.code_da AND daryaft2tarikhtagir_show_max.code_dy = daryaft2.code_dy INNER JOIN                nagde_vagozari_daryafty2 ON daryaft2.salmali = nagde_vagozari_daryafty2.salmali AND daryaft2.id = nagde_vagozari_daryafty2.id_chek AND                 daryaft2.code_a = nagde_vagozari_daryafty2.code_a AND daryaft2.code_sh = nagde_vagozari_daryafty2.code_sh AND daryaft2.code_b = nagde_vagozari_daryafty2.code_b AND                daryaft2.code_da = nagde_vagozari_daryafty2.code_da AND daryaft2.code_dy = nagde_vagozari_daryafty2.code_dy ON nagde_vagozari_daryafty1.salmali = nagde_vagozari_daryafty2.salmali AND               nagde_vagozari_daryafty1.code = nagde_vagozari_daryafty2.code AND              nagde_vagozari_daryafty1.code_a = nagde_vagozari_daryafty2.code_a AND nagde_vagozari_daryafty1.code_sh = nagde_vagozari_daryafty2.code_sh AND                 nagde_vagozari_daryafty1.code_b = nagde_vagozari_daryafty2.code_b AND nagde_vagozari_daryafty1.code_da = nagde_vagozari_daryafty2.code_da AND                 nagde_vagozari_daryafty1.code_dy = nagde_vagozari_daryafty2.code_dy LEFT OUTER JOIN               shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND               daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code ON             zirgroh_vabaste.code_dy = daryaft2.code_dy AND zirgroh_vabaste.code_da = daryaft2.code_da AND zirgroh_vabaste.code_b = daryaft2.code_b AND              zirgroh_vabaste.code_sh = daryaft2.code_sh AND zirgroh_vabaste.code_a = daryaft2.code_a AND zirgroh_vabaste.code_m = daryaft2.code_zv_h_a AND            zirgroh_vabaste.code_groh = daryaft2.code_gv_h_a AND zirgroh_vabaste.salmali = daryaft2.salmali LEFT OUTER JOIN        moshakhasat_bank ON nagde_vagozari_daryafty1.code_dy = moshakhasat_bank.code_dy AND nagde_vagozari_daryafty1.code_da = moshakhasat_bank.code_da AND         nagde_vagozari_daryafty1.code_b = moshakhasat_bank.code_b AND nagde_vagozari_daryafty1.code_sh = moshakhasat_bank.code_sh AND         nagde_vagozari_daryafty1.code_a = moshakhasat_bank.code_a AND nagde_vagozari_daryafty1.code_t2b = moshakhasat_bank.code_t2 AND       nagde_vagozari_daryafty1.code_tb = moshakhasat_bank.code_t AND nagde_vagozari_daryafty1.code_mb = moshakhasat_bank.code_m AND       nagde_vagozari_daryafty1.code_kb = moshakhasat_bank.code_k AND nagde_vagozari_daryafty1.code_gb = moshakhasat_bank.code_g AND         nagde_vagozari_daryafty1.salmali = moshakhasat_bank.salmali GROUP BY daryaft2.mablag_chek,nagde_vagozari_daryafty1.code_gb, nagde_vagozari_daryafty1.code_kb, nagde_vagozari_daryafty1.code_mb, nagde_vagozari_daryafty1.code_tb,   nagde_vagozari_daryafty1.code_t2b, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi, daryaft2.sh_jari, zirgroh_vabaste.name_m, daryaft2.id, shobe_show.name_k,      nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code, code_hasab.name_m, moshakhasat_bank.format_chap_chek, nagde_vagozari_daryafty2.code_a,     nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy, daryaft2.SharhChek,    zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel
-GO
-
-CREATE VIEW [dbo].[sanad] AS SELECT        sanad1.salmali, sanad1.code_s, sanad1.date_s, sanad1.sharh, sanad1.taraz, sanad1.sabt_m, sanad1.sabt_g, sanad1.sum_bad, sanad1.sum_bas, sanad1.ekhtalaf,       sanad2.r, sanad2.code_h, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_mh, sanad2.sharh_articl, sanad2.mab_bad,      sanad2.mab_bas, code_hasab.name_m, markaz_hazene.name_m AS name_ma, sanad1.id, isnull(sanad1.noe,0) as noe , CASE WHEN sanad2.mab_bad > 0 THEN 1 ELSE 2 END AS noe_bad_bas,       CASE WHEN sanad2.code_mh > 0 AND sanad2.code_zirgoroh > 0 THEN ltrim(rtrim(CAST(sanad2.code_h AS nvarchar(25)))) + CAST(sanad2.code_goroh AS nvarchar(10))     + CAST(sanad2.code_zirgoroh AS nvarchar(10)) ELSE sanad2.code_h END AS code_h_m, CASE WHEN sanad2.code_mh > 0 AND      sanad2.code_zirgoroh > 0 THEN zirgroh_vabaste.name_m ELSE code_hasab.name_m END AS name_h_m, sanad1.code_sal, sanad2.sh_atf, isnull(sanad2.noe_atf,'') as noe_atf, sanad2.shomare,      sanad2.dae_ch, sanad2.code_hd, sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.vagh, sanad1.code_a, sanad1.code_sh,    sanad1.code_b, sanad1.code_da, sanad1.code_dy, sanad2.chek, sanad2.sh_fish, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh,   zirgroh_vabaste.name_m AS name_vabaste,sanad2.CodeSEtebar, dbo.sanad1.Atf   FROM            zirgroh_vabaste RIGHT OUTER JOIN    sanad2 ON zirgroh_vabaste.salmali = sanad2.salmali  AND zirgroh_vabaste.code_m3 = sanad2.code_m3  AND zirgroh_vabaste.code_m2 = sanad2.code_m2 AND zirgroh_vabaste.code_m1 = sanad2.code_m1 AND zirgroh_vabaste.code_m = sanad2.code_zirgoroh AND zirgroh_vabaste.code_groh = sanad2.code_goroh AND     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.code_sh = sanad2.code_sh AND zirgroh_vabaste.code_b = sanad2.code_b AND       zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_dy = sanad2.code_dy LEFT OUTER JOIN     code_hasab ON sanad2.code_t2 = code_hasab.code_t2 AND sanad2.code_dy = code_hasab.code_dy AND sanad2.code_da = code_hasab.code_da AND    sanad2.code_b = code_hasab.code_b AND sanad2.code_sh = code_hasab.code_sh AND sanad2.code_a = code_hasab.code_a AND sanad2.salmali = code_hasab.salmali AND     sanad2.code_g = code_hasab.code_g AND sanad2.code_k = code_hasab.code_k AND sanad2.code_m = code_hasab.code_m AND    sanad2.code_t = code_hasab.code_t RIGHT OUTER JOIN   sanad1 ON sanad2.code_dy = sanad1.code_dy AND sanad2.code_da = sanad1.code_da AND sanad2.code_b = sanad1.code_b AND     sanad2.code_sh = sanad1.code_sh AND sanad2.code_a = sanad1.code_a AND sanad2.salmali = sanad1.salmali AND sanad2.code_s = sanad1.code_s LEFT OUTER JOIN     ertabat_markaz_hazeine ON sanad2.code_dy = ertabat_markaz_hazeine.code_dy AND sanad2.code_da = ertabat_markaz_hazeine.code_da AND        sanad2.code_b = ertabat_markaz_hazeine.code_b AND sanad2.code_sh = ertabat_markaz_hazeine.code_sh AND sanad2.code_a = ertabat_markaz_hazeine.code_a AND       sanad2.code_g = ertabat_markaz_hazeine.code_g AND sanad2.salmali = ertabat_markaz_hazeine.salmali AND sanad2.code_k = ertabat_markaz_hazeine.code_k AND      sanad2.code_m = ertabat_markaz_hazeine.code_m AND sanad2.code_t = ertabat_markaz_hazeine.code_t AND sanad2.code_mh = ertabat_markaz_hazeine.code_mh LEFT OUTER JOIN       markaz_hazene ON ertabat_markaz_hazeine.code_dy = markaz_hazene.code_dy AND ertabat_markaz_hazeine.code_da = markaz_hazene.code_da AND     ertabat_markaz_hazeine.code_b = markaz_hazene.code_b AND ertabat_markaz_hazeine.code_sh = markaz_hazene.code_sh AND   ertabat_markaz_hazeine.code_a = markaz_hazene.code_a AND ertabat_markaz_hazeine.salmali = markaz_hazene.salmali AND   ertabat_markaz_hazeine.code_mh = markaz_hazene.code_m
-GO
-
-CREATE VIEW [dbo].[sanad_kol] AS SELECT        sanad.salmali, sanad.code_s, sanad.date_s, sanad.sharh, sanad.taraz, sanad.sabt_m, sanad.sabt_g, sanad.sum_bad, sanad.sum_bas, sanad.ekhtalaf, sanad.r,                          sanad.code_h, sanad.code_g, sanad.code_k, sanad.code_m, sanad.code_t, sanad.code_mh, LTRIM(RTRIM(sanad.sharh_articl)) AS sharh_articl, sanad.mab_bad, sanad.mab_bas,                           sanad.name_m, sanad.id, sanad.noe, sanad.noe_bad_bas, sanad.code_h_m, sanad.name_h_m, sanad.code_sal, sanad.sh_atf, sanad.noe_atf, kol_hasab.code_h AS code_hk,                          LTRIM(RTRIM(kol_hasab.name_k)) AS name_k, moein_hasab.code_h AS code_hm, LTRIM(RTRIM(moein_hasab.name_m)) AS name_mh, sanad.name_m AS name_t, sanad.shomare, sanad.code_a,                          sanad.code_sh, sanad.code_b, sanad.code_da, sanad.code_dy, sanad.chek, sanad.sh_fish, sanad.code_t2, sanad.code_goroh, sanad.code_zirgoroh, tafsili_hasab.code_h AS code_ht,                         LTRIM(RTRIM(tafsili_hasab.name_t)) AS name_ht, LTRIM(RTRIM(sanad.name_vabaste)) AS name_vabaste, code_hasab.name_m AS name_h, sanad.Atf FROM            sanad INNER JOIN                        kol_hasab ON sanad.salmali = kol_hasab.salmali AND sanad.code_g = kol_hasab.code_g AND sanad.code_k = kol_hasab.code_k AND sanad.code_a = kol_hasab.code_a AND                       sanad.code_sh = kol_hasab.code_sh AND sanad.code_b = kol_hasab.code_b AND sanad.code_da = kol_hasab.code_da AND sanad.code_dy = kol_hasab.code_dy INNER JOIN                      moein_hasab ON sanad.salmali = moein_hasab.salmali AND sanad.code_g = moein_hasab.code_g AND sanad.code_k = moein_hasab.code_k AND                      sanad.code_m = moein_hasab.code_m AND sanad.code_a = moein_hasab.code_a AND sanad.code_sh = moein_hasab.code_sh AND sanad.code_b = moein_hasab.code_b AND                     sanad.code_da = moein_hasab.code_da AND sanad.code_dy = moein_hasab.code_dy LEFT OUTER JOIN                    code_hasab ON sanad.code_t2 = code_hasab.code_t2 AND sanad.code_dy = code_hasab.code_dy AND sanad.code_da = code_hasab.code_da AND                    sanad.code_b = code_hasab.code_b AND sanad.code_sh = code_hasab.code_sh AND sanad.code_a = code_hasab.code_a AND sanad.code_t = code_hasab.code_t AND                   sanad.code_m = code_hasab.code_m AND sanad.code_k = code_hasab.code_k AND sanad.code_g = code_hasab.code_g AND sanad.salmali = code_hasab.salmali LEFT OUTER JOIN                 tafsili_hasab ON sanad.code_dy = tafsili_hasab.code_dy AND sanad.code_da = tafsili_hasab.code_da AND sanad.code_b = tafsili_hasab.code_b AND                 sanad.code_sh = tafsili_hasab.code_sh AND sanad.code_a = tafsili_hasab.code_a AND sanad.salmali = tafsili_hasab.salmali AND sanad.code_g = tafsili_hasab.code_g AND                  sanad.code_k = tafsili_hasab.code_k AND sanad.code_m = tafsili_hasab.code_m AND sanad.code_t = tafsili_hasab.code_t
-GO
-
-CREATE VIEW [dbo].[show_dehyari]  AS  SELECT   dehyari.code_a, astan.name_a, dehyari.code_sh, shahrastan.name_sh, dehyari.code_b, bakhsh.name_b,  dehyari.code_da, dahastan.name_da, dehyari.code_dy, dehyari.name_dy, dehyari.code_posty, dehyari.tel, dehyari.fax,   dehyari.adress, dehyari.arm, dehyari.codeing_p, dehyari.sabt,dehyari.Daraje,dehyari.Groh,Jamiyat,Kanevar        , dehyari.Bostan, dehyari.AtashNeshani, dehyari.GameZobale, dehyari.HamleZpbale, dehyari.GolzarShohada, dehyari.Aramestan, dehyari.Gasalkhane, dehyari.Email,NameLatin,ShenaseMaliyati,KilidKhososi,sh_egtasadi,KilidOmomi  FROM       dehyari INNER JOIN  astan ON dehyari.code_a = astan.code_a INNER JOIN  shahrastan ON dehyari.code_a = shahrastan.code_a AND dehyari.code_sh = shahrastan.code_sh INNER JOIN   bakhsh ON dehyari.code_a = bakhsh.code_a AND dehyari.code_sh = bakhsh.code_sh AND     dehyari.code_b = bakhsh.code_b INNER JOIN   dahastan ON dehyari.code_a = dahastan.code_a AND dehyari.code_sh = dahastan.code_sh AND    dehyari.code_b = dahastan.code_b AND dehyari.code_da = dahastan.code_da
-GO
-
-CREATE VIEW [dbo].[show_moror_dasta_chek] AS SELECT        moror_dasta_chek.salmali, moror_dasta_chek.code_hb, moror_dasta_chek.name_hb, moror_dasta_chek.code_gb, moror_dasta_chek.code_kb, moror_dasta_chek.code_mb,                         moror_dasta_chek.code_tb, moror_dasta_chek.code_d, moror_dasta_chek.name_d, moror_dasta_chek.mablag, moror_dasta_chek.date_ch, moror_dasta_chek.vazeat, moror_dasta_chek.code_dar,                       moror_dasta_chek.name_dar, moror_dasta_chek.code_g_dar, moror_dasta_chek.code_k_dar, moror_dasta_chek.code_m_dar, moror_dasta_chek.code_t_dar, moror_dasta_chek.sh_chek,                       moror_dasta_chek.r, sanad2.code_s, moror_dasta_chek.code_a, moror_dasta_chek.code_sh, moror_dasta_chek.code_b, moror_dasta_chek.code_da, moror_dasta_chek.code_dy,                      moror_dasta_chek.code_t2b, RTRIM(CAST(zirgroh_vabaste.code_groh AS nvarchar(10))) + RTRIM(CAST(zirgroh_vabaste.code_m AS nvarchar(10))) AS code_v, zirgroh_vabaste.name_m AS name_v,                  sanad2.vagh, moror_dasta_chek.mablagd, moror_dasta_chek.date_chd, moror_dasta_chek.babatd, moror_dasta_chek.daryaftkonandehh, moror_dasta_chek.vazeatd FROM            zirgroh_vabaste RIGHT OUTER JOIN                         sanad2 ON zirgroh_vabaste.code_m3 = sanad2.code_m3d AND zirgroh_vabaste.code_m2 = sanad2.code_m2d AND zirgroh_vabaste.code_m1 = sanad2.code_m1d AND                       zirgroh_vabaste.code_m = sanad2.code_zirgoroh_d AND zirgroh_vabaste.code_groh = sanad2.code_goroh_d AND zirgroh_vabaste.code_dy = sanad2.code_dy AND                         zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_b = sanad2.code_b AND zirgroh_vabaste.code_sh = sanad2.code_sh AND                     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.salmali = sanad2.salmali RIGHT OUTER JOIN                      moror_dasta_chek ON sanad2.code_t2 = moror_dasta_chek.code_t2b AND sanad2.code_dy = moror_dasta_chek.code_dy AND sanad2.code_da = moror_dasta_chek.code_da AND                        sanad2.code_b = moror_dasta_chek.code_b AND sanad2.code_sh = moror_dasta_chek.code_sh AND sanad2.code_a = moror_dasta_chek.code_a AND                       sanad2.salmali = moror_dasta_chek.salmali AND sanad2.code_g = moror_dasta_chek.code_gb AND sanad2.code_k = moror_dasta_chek.code_kb AND                        sanad2.code_m = moror_dasta_chek.code_mb AND sanad2.code_t = moror_dasta_chek.code_tb AND sanad2.shomare = moror_dasta_chek.sh_chek AND sanad2.mab_bas > 0 AND                     sanad2.chek = 1
-GO
-
-CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy
-GO
-
-CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
-GO
-
-CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT     budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m,                      budje_pishnahadi_daramad_show.code_t, budje_pishnahadi_daramad_show.code_t2, budje_pishnahadi_daramad_show.code_hk,                     budje_pishnahadi_daramad_show.name_k, budje_pishnahadi_daramad_show.code_hm, budje_pishnahadi_daramad_show.name_m,                    budje_pishnahadi_daramad_show.code_ht, budje_pishnahadi_daramad_show.name_t, budje_pishnahadi_daramad_show.code_h_t2,                     budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL                     THEN round((sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_p ELSE 0 END AS mab_boje_p,                    budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL                     THEN budje_pishnahadi_daramad_show.mab_boje_m ELSE 0 END AS mab_boje_m,                    budje_pishnahadi_daramad_show.sahm_jari_m, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_motamem ELSE 0 END AS  mab_boje_motamem,                   budje_pishnahadi_daramad_show.sahm_jarie_motamem,CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL                  THEN budje_pishnahadi_daramad_show.mab_boje_motamem_p ELSE 0 END AS  mab_boje_motamem_p,                 budje_pishnahadi_daramad_show.sahm_jarie_motamem_p FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                sanad_jamA ( @dateAs,@dateTa )  as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                 budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                 budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                 budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                 budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND               budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND              budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND             budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND          budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy WHERE    budje_pishnahadi_daramad_show.salmali =@sal and  (budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
-GO
-
-CREATE PROCEDURE [dbo].[Tafrigbodjetafsili]  ( @date_s_min char(10),@date_s_max char(10), @code_s_min int, @code_s_max int     )AS begin if @code_s_min > 0   begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,   serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,  serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,  serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,  serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,     serch_hasab_tafrig_tafzel.name_t2 FROM            sanad_kol FULL OUTER JOIN   serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND    sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR    sanad_kol.noe IS NULL)AND     sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t AND     sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND     sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali    and  sanad_kol.code_s between @code_s_min and @code_s_max  FULL OUTER JOIN    boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND      serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND     serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,     serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,      serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,         serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null  end  else  begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,  serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,    serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end  AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,   serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,     serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,    serch_hasab_tafrig_tafzel.name_t2  FROM            sanad_kol FULL OUTER JOIN  serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND   sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND  sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t  AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR  sanad_kol.noe IS NULL) AND  sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND  sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali     and  sanad_kol.date_s between @date_s_min and @date_s_max FULL OUTER JOIN  boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND    serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND   serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali  GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,   serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,     serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,      serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null end end
-GO
-
-CREATE VIEW [dbo].[View_Khanevar_Zamin] AS SELECT        Table_ER_Zamin.Address, Table_ER_Khanevar_Afrad.CodeMelli, Table_ER_Zamin.Sanad, Table_ER_Zamin.Chah, Table_ER_Zamin.Karbari, Table_ER_Zamin.NoeZamin,   Table_ER_Zamin.Gharb, Table_ER_Zamin.Sharg, Table_ER_Zamin.Jonub, Table_ER_Zamin.Shomal, Table_ER_Khanevar_Afrad.CodeKhanevar, Table_ER_Khanevar_Afrad.Name,    Table_ER_Khanevar_Afrad.LastName, Table_ER_Zamin.code_dy, Table_ER_Zamin.Id, Table_ER_Khanevar_Afrad.Id AS IdFard, Table_ER_Khanevar_Afrad.Sarparast,    Table_ER_Zamin.Name AS NameTag, Table_ER_Zamin.LastName AS LastNameTag, Table_ER_Khanevar_Afrad.ShShenasname, Table_ER_Khanevar_Afrad.NamePedar,Table_ER_Zamin.ShPelak,Table_ER_Zamin.Bakh , Table_ER_Zamin.Gatae , Table_ER_Zamin.Hoze,Table_ER_Khanevar_Afrad.Id as IdKh  FROM            Table_ER_Khanevar_Afrad INNER JOIN   Table_ER_Zamin ON Table_ER_Khanevar_Afrad.Id = Table_ER_Zamin.Name AND Table_ER_Khanevar_Afrad.CodeKhanevar = Table_ER_Zamin.LastName AND  Table_ER_Khanevar_Afrad.code_dy = Table_ER_Zamin.code_dy
+-- The code ALTERs this view at start once it has added babatd, daryaftkonandehh, date_chd, mablagd, vazeatd; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[show_moror_dasta_chek] AS SELECT        moror_dasta_chek.salmali, moror_dasta_chek.code_hb, moror_dasta_chek.name_hb, moror_dasta_chek.code_gb, moror_dasta_chek.code_kb, moror_dasta_chek.code_mb,                         moror_dasta_chek.code_tb, moror_dasta_chek.code_d, moror_dasta_chek.name_d, moror_dasta_chek.mablag, moror_dasta_chek.date_ch, moror_dasta_chek.vazeat, moror_dasta_chek.code_dar,                       moror_dasta_chek.name_dar, moror_dasta_chek.code_g_dar, moror_dasta_chek.code_k_dar, moror_dasta_chek.code_m_dar, moror_dasta_chek.code_t_dar, moror_dasta_chek.sh_chek,                       moror_dasta_chek.r, sanad2.code_s, moror_dasta_chek.code_a, moror_dasta_chek.code_sh, moror_dasta_chek.code_b, moror_dasta_chek.code_da, moror_dasta_chek.code_dy,                      moror_dasta_chek.code_t2b, RTRIM(CAST(zirgroh_vabaste.code_groh AS nvarchar(10))) + RTRIM(CAST(zirgroh_vabaste.code_m AS nvarchar(10))) AS code_v, zirgroh_vabaste.name_m AS name_v,                  sanad2.vagh, NULL AS [mablagd], NULL AS [date_chd], NULL AS [babatd], NULL AS [daryaftkonandehh], NULL AS [vazeatd] FROM            zirgroh_vabaste RIGHT OUTER JOIN                         sanad2 ON zirgroh_vabaste.code_m3 = sanad2.code_m3d AND zirgroh_vabaste.code_m2 = sanad2.code_m2d AND zirgroh_vabaste.code_m1 = sanad2.code_m1d AND                       zirgroh_vabaste.code_m = sanad2.code_zirgoroh_d AND zirgroh_vabaste.code_groh = sanad2.code_goroh_d AND zirgroh_vabaste.code_dy = sanad2.code_dy AND                         zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_b = sanad2.code_b AND zirgroh_vabaste.code_sh = sanad2.code_sh AND                     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.salmali = sanad2.salmali RIGHT OUTER JOIN                      moror_dasta_chek ON sanad2.code_t2 = moror_dasta_chek.code_t2b AND sanad2.code_dy = moror_dasta_chek.code_dy AND sanad2.code_da = moror_dasta_chek.code_da AND                        sanad2.code_b = moror_dasta_chek.code_b AND sanad2.code_sh = moror_dasta_chek.code_sh AND sanad2.code_a = moror_dasta_chek.code_a AND                       sanad2.salmali = moror_dasta_chek.salmali AND sanad2.code_g = moror_dasta_chek.code_gb AND sanad2.code_k = moror_dasta_chek.code_kb AND                        sanad2.code_m = moror_dasta_chek.code_mb AND sanad2.code_t = moror_dasta_chek.code_tb AND sanad2.shomare = moror_dasta_chek.sh_chek AND sanad2.mab_bas > 0 AND                     sanad2.chek = 1
 GO
 
 -- ---------------------------------------------------------------------------------------------
@@ -5849,56 +5755,6 @@ WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
           AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal_rooz * 100 + @mah_rooz)
 GO
 
--- Staff in service on @date_rooz (Shamsi yyyy/mm/dd): personel_motabar_mahane over that one day.
--- Callers read code_p, code_estekhdam or code_estakhdam, sh_hokm and the organisation codes.
-CREATE PROCEDURE [dbo].[Persnel_motabar] (@date_rooz char(10)) AS
-SELECT code_p, name_k, olaviat, code_estekhdam, code_estekhdam AS code_estakhdam, sh_hokm, name_p, family_p,
-       date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy
-FROM dbo.personel_motabar_mahane(@date_rooz, @date_rooz)
-GO
-
--- Leave balances carried over from fiscal year @code_salmali (D_Frm_Av_Morakhasi_Entegal binds
--- code_p, name_p, name_karkard, mande_rooz, mande_saat, mande_dagige, code_morakhasi): the opening
--- balances recorded for that year of the staff of employment type @code_estekhdam in service on
--- @tarikhe_rooz, for the leave types in force (morakhasi types that carry over).
-CREATE PROCEDURE [dbo].[Mande] (@tarikhe_rooz char(10), @sal_rooz int, @mah_rooz int, @code_salmali int,
-    @code_estekhdam int, @morakhasiha nvarchar(4000), @code_salmali_entekhabi int) AS
-SELECT p.code_p, p.name_p + ' ' + p.family_p AS name_p, m.name_karkard,
-       SUM(CAST(a.rooz AS int)) AS mande_rooz, SUM(CAST(a.saat AS int)) AS mande_saat,
-       SUM(CAST(a.dagige AS int)) AS mande_dagige,
-       m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
-FROM dbo.p_av_morakhasie_avale_dore AS a
-     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
-     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
-WHERE a.salmali = @code_salmali
-  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikhe_rooz, @tarikhe_rooz) AS t
-        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy)
-GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
-GO
-
--- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
--- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
--- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
--- @code_g1/@code_k1 .. @code_g2/@code_k2.
-CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
-    @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
-    @code_g2 int, @code_k2 int) AS
-SELECT k.code_g, k.code_k, k.name_k,
-       (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
-            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
-       (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
-            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
-FROM dbo.kol_hasab AS k
-WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.code_b = @code_b AND k.code_da = @code_da AND k.code_dy = @code_dy
-  AND (@noe = 0 OR (k.code_g * 1000 + k.code_k >= @code_g1 * 1000 + @code_k1 AND k.code_g * 1000 + k.code_k <= @code_g2 * 1000 + @code_k2))
-GO
-
 -- Voucher totals per account up to @date (Shamsi yyyy/mm/dd), read by tafrig_bodje_9/10/11 joined on
 -- salmali, the account codes and the organisation codes.
 CREATE FUNCTION [dbo].[sanad_jam] (@date char(10)) RETURNS table AS RETURN (
@@ -5954,27 +5810,29 @@ WHERE (s.vaziat = N'مرخصی پزشکی' OR s.vaziat = N'مرخصی بدون �
         AND o.code_dy = s.code_dy AND o.date_ejra <= @dat_payan AND o.date_sodor <= @dat_payan))
 GO
 
--- The chart of accounts of fiscal year @salmali (account pickers of Miritor:
--- Form_entakhab_hasab_asli_vabaste12 filters code_g, salmali and the organisation codes).
-CREATE FUNCTION [dbo].[code_hasabF] (@salmali int, @code_dy nvarchar(50)) RETURNS table AS RETURN (
-SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.name_m, c.salmali, c.noe_vabaste,
-       c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
-FROM dbo.code_hasab AS c WHERE c.salmali = @salmali)
+-- Leave taken from @shoro to @payan in fiscal year @code_salmali by staff of employment type
+-- @code_estekhdam (DateFunction sums Qi, the days of each permit, per person and leave type);
+-- a permit reaches its person through the decree it was issued under (sh_hokm).
+CREATE FUNCTION [dbo].[For_morakhasi_rafte_jadid] (@shoro char(10), @payan char(10), @code_salmali int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT h.code_p, m.code_morakhasi, m.jam_rooz AS Qi, m.start_date, m.end_date, m.shomare, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_av_morakhasi_mojavez AS m
+     INNER JOIN dbo.p_Ev_Ahkam_Moshakhasat AS h ON h.sh_hokm = m.sh_hokm AND h.code_a = m.code_a AND h.code_sh = m.code_sh AND h.code_b = m.code_b AND h.code_da = m.code_da AND h.code_dy = m.code_dy
+WHERE m.salmali = @code_salmali AND m.start_date >= @shoro AND m.start_date <= @payan
+  AND h.code_estakhdam = @code_estekhdam AND ISNULL(m.flag, 0) = 0)
 GO
 
--- Accounts of fiscal year @salmali with the subsidiary (vabaste) accounts linked to them
--- (Form_sanad_ha1Del, mivirel's purchase request): code_hv/name_hv are the linked subgroup's code and
--- name, code_groh/code_zirgroh its group and subgroup.
-CREATE FUNCTION [dbo].[Code_hasabAll] (@salmali int) RETURNS table AS RETURN (
-SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.salmali, e.code_groh, e.code_zirgroh,
-       z.code_m AS code_hv, z.name_m AS name_hv, c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
-FROM dbo.code_hasab AS c
-     INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.salmali = c.salmali AND e.code_g = c.code_g AND e.code_k = c.code_k
-        AND e.code_m = c.code_m AND e.code_t = c.code_t AND e.code_t2 = c.code_t2 AND e.code_a = c.code_a
-        AND e.code_sh = c.code_sh AND e.code_b = c.code_b AND e.code_da = c.code_da AND e.code_dy = c.code_dy
-     INNER JOIN dbo.zirgroh_vabaste AS z ON z.salmali = e.salmali AND z.code_groh = e.code_groh AND z.code_m = e.code_zirgroh
-        AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy
-WHERE c.salmali = @salmali)
+-- Leave types with the settings in force in month @sal/@mah (F1_Frm_morakhasiha's pickers).
+CREATE FUNCTION [dbo].[morakhasie_motabar_avaldore] (@sal int, @mah int) RETURNS table AS RETURN (
+SELECT m.name_karkard, m.noe_morakhasi, CAST(NULL AS nvarchar(50)) AS mabna, m.megyas, m.code_morakhasi, k.code_khososiat,
+       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
+       m.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_morakhasi_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = k.code_morakhasi AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
+        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
+          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
 GO
 
 -- ---------------------------------------------------------------------------------------------
@@ -6051,8 +5909,15 @@ FROM dbo.budje_pishnahadi_hazinejari AS b
         AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
 GO
 
--- Views the code reads but never creates or writes, written from their callers: the table
--- the view shows (b) with the further columns the callers read, looked up where a table holds them.
+-- ---------------------------------------------------------------------------------------------
+-- Bravara: the household register view its other View_Khanevar* views and forms read.
+-- ---------------------------------------------------------------------------------------------
+-- Household members with their household's address (CodeKhanevar is the household's id).
+CREATE VIEW [dbo].[View_Khanevar] AS
+SELECT a.*, k.Address, k.Phone, k.Saken, k.Khiaban, k.Kuche, k.Pelak, k.CodePosti
+FROM dbo.Table_ER_Khanevar_Afrad AS a
+     LEFT OUTER JOIN dbo.Table_ER_Khanevar AS k ON k.id = a.CodeKhanevar AND k.code_dy = a.code_dy
+GO
 
 CREATE VIEW [dbo].[AddressAllShow] AS
 SELECT b.*,
@@ -6092,6 +5957,18 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [pi_name_amaliat],
        CAST(NULL AS nvarchar(200)) AS [pi_name_vahed]
 FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
+GO
+
+CREATE VIEW [dbo].[code_hasabvabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS nvarchar(50)) AS [gofl],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       (SELECT TOP (1) x.[name_h] FROM dbo.[dasta_chek] AS x WHERE x.[code_h] = b.[code_h] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h]
+FROM dbo.[code_hasab] AS b
 GO
 
 CREATE VIEW [dbo].[d_bigani_name_varde] AS
@@ -6163,7 +6040,7 @@ GO
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
@@ -6171,7 +6048,7 @@ CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [gofl],
        CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[ertabat_markaz_h] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -6549,6 +6426,25 @@ SELECT b.*
 FROM dbo.[sanad2] AS b
 GO
 
+CREATE VIEW [dbo].[serch_hasab_tafrig_tafzel] AS
+SELECT b.*
+FROM dbo.[serch_hasab] AS b
+GO
+
+CREATE VIEW [dbo].[serch_hasab_vabaste] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [code_groh],
+       CAST(NULL AS nvarchar(50)) AS [code_hv],
+       CAST(NULL AS int) AS [code_m1],
+       CAST(NULL AS int) AS [code_m2],
+       CAST(NULL AS int) AS [code_m3],
+       CAST(NULL AS int) AS [code_zirgroh],
+       CAST(NULL AS nvarchar(200)) AS [name_groh],
+       CAST(NULL AS nvarchar(200)) AS [name_hv],
+       CAST(NULL AS nvarchar(200)) AS [name_zirgroh]
+FROM dbo.[serch_hasab] AS b
+GO
+
 CREATE VIEW [dbo].[shobe_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [code_ba],
@@ -6624,5 +6520,158 @@ CREATE VIEW [dbo].[vosol_bargashti_show] AS
 SELECT b.*,
        CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
 FROM dbo.[vosol_bargashti1] AS b
+GO
+
+CREATE  VIEW   budje_pishnahadi_daramad_show AS SELECT      serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,        serch_hasab.code_h_t2, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy,    budje_pishnahadi_daramad_1.mab_p_v_g_dore_gabl, budje_pishnahadi_daramad_1.mab_p_b_m_dore_gabl, budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord,          budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord, budje_pishnahadi_daramad_1.mab_boje_p, budje_pishnahadi_daramad_1.sahm_jari,         budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord + budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord AS sum_mab_p_v_g, budje_pishnahadi_daramad_1.mab_boje_m,         budje_pishnahadi_daramad_1.sahm_jari_m, budje_pishnahadi_daramad_1.mab_boje_motamem, budje_pishnahadi_daramad_1.sahm_jarie_motamem, budje_pishnahadi_daramad_1.mab_boje_motamem_p,        budje_pishnahadi_daramad_1.sahm_jarie_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,       serch_hasab.name_t,  budje_pishnahadi_daramad_1.MR5     FROM          budje_pishnahadi_daramad AS budje_pishnahadi_daramad_1 RIGHT OUTER JOIN       serch_hasab ON budje_pishnahadi_daramad_1.salmali = serch_hasab.salmali AND budje_pishnahadi_daramad_1.code_g = serch_hasab.code_g AND      budje_pishnahadi_daramad_1.code_k = serch_hasab.code_k AND budje_pishnahadi_daramad_1.code_m = serch_hasab.code_m AND       budje_pishnahadi_daramad_1.code_t = serch_hasab.code_t AND budje_pishnahadi_daramad_1.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_daramad_1.code_a = serch_hasab.code_a AND budje_pishnahadi_daramad_1.code_sh = serch_hasab.code_sh AND     budje_pishnahadi_daramad_1.code_b = serch_hasab.code_b AND budje_pishnahadi_daramad_1.code_da = serch_hasab.code_da AND         budje_pishnahadi_daramad_1.code_dy = serch_hasab.code_dy WHERE        (serch_hasab.code_g = '7') AND (serch_hasab.code_t2 > 0)
+GO
+
+CREATE  VIEW  budje_pishnahadi_hazinejari_show AS SELECT        serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,       serch_hasab.code_h_t2 AS code_h, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy, '0' AS g_fahal,          budje_pishnahadi_hazinejari.tadad_g_salmagabl, budje_pishnahadi_hazinejari.mab_g_salmagabl, budje_pishnahadi_hazinejari.tadad_mosavab_salgab,          budje_pishnahadi_hazinejari.mab_mosavab_salgabl, budje_pishnahadi_hazinejari.tadad_pishnadi, budje_pishnahadi_hazinejari.mab_pishnadi, budje_pishnahadi_hazinejari.tadad_mosavab,       budje_pishnahadi_hazinejari.mab_mosavab, budje_pishnahadi_hazinejari.tadad_motamem, budje_pishnahadi_hazinejari.mab_motamem, budje_pishnahadi_hazinejari.tadad_motamem_p,          budje_pishnahadi_hazinejari.mab_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,      serch_hasab.name_t FROM            budje_pishnahadi_hazinejari RIGHT OUTER JOIN         serch_hasab ON budje_pishnahadi_hazinejari.code_dy = serch_hasab.code_dy AND budje_pishnahadi_hazinejari.code_da = serch_hasab.code_da AND        budje_pishnahadi_hazinejari.code_b = serch_hasab.code_b AND budje_pishnahadi_hazinejari.code_sh = serch_hasab.code_sh AND        budje_pishnahadi_hazinejari.code_a = serch_hasab.code_a AND budje_pishnahadi_hazinejari.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_hazinejari.code_t = serch_hasab.code_t AND budje_pishnahadi_hazinejari.code_m = serch_hasab.code_m AND   budje_pishnahadi_hazinejari.code_k = serch_hasab.code_k AND budje_pishnahadi_hazinejari.code_g = serch_hasab.code_g AND        budje_pishnahadi_hazinejari.salmali = serch_hasab.salmali WHERE        (serch_hasab.code_g = '8') AND (serch_hasab.code_k = 1 OR       serch_hasab.code_k = 2) AND (serch_hasab.code_t2 > 0)
+GO
+
+CREATE VIEW p_M_Mohasebe_HoGOgShowKoli AS SELECT        code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, '1' AS Expr1, '0' AS s1, '0' AS s2, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_HoGOg WHERE        (name_amalkar <> N'معوقه') UNION SELECT        code_estakhdam, sal_moaser, mah_moaser, code_p, name_amalkar, magdar, noe_amalkar, '2' AS Noe, sal_jari, mah_jari, code_a, code_sh, code_b, code_da, code_dy FROM            dbo.p_M_Mohasebe_Moavage_sanad_hoGOg WHERE        (name_amalkar <> N'خالص پرداختی') AND (name_amalkar <> N'معوقه') AND (name_amalkar <> N'مشمول بیمه') AND (name_amalkar <> N'مشمول مالیات') AND     (name_amalkar <> N'بیمه تامین اجتماعی سهم کارفرما') AND (name_amalkar <> N'بیمه خدمات درمانی سهم کار فرما')  AND (name_amalkar <> N'کارکرد موثر') AND (name_amalkar <> N'بیمه بیکاری') AND (name_amalkar <> N'بیمه بازنشستگی سهم کار فرما') AND (name_amalkar <> N'مشمول بازنشستگی') and   (name_amalkar <> N'معوقه مالیات')
+GO
+
+CREATE FUNCTION [dbo].[personel_motabar_mahane](@date_shoro  char(10) ,@dat_payan char(10) )   RETURNS table  as  return (  SELECT        code_p,(select top(1) name_p + ' ' + family_p  from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy    ) as name_k, olaviat,code_estakhdam code_estekhdam, sh_hokm,(select top(1) name_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as name_p,(select top(1) family_p from p_etlate_persnel where p_Ev_Ahkam_Moshakhasat_show.code_p=code_p  and p_Ev_Ahkam_Moshakhasat_show.code_a=code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=code_dy ) as family_p, date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy  FROM            dbo.p_Ev_Ahkam_Moshakhasat as p_Ev_Ahkam_Moshakhasat_show where  code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as a where    p_Ev_Ahkam_Moshakhasat_show.code_a=a.code_a and   p_Ev_Ahkam_Moshakhasat_show.code_b=a.code_b  and p_Ev_Ahkam_Moshakhasat_show.code_sh=a.code_sh  and p_Ev_Ahkam_Moshakhasat_show.code_da=a.code_da and   p_Ev_Ahkam_Moshakhasat_show.code_dy=a.code_dy and   a.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and a.vaziat=N'پایان خدمت' and   a.date_ejra<=@date_shoro and (a.date_atabar>=@dat_payan or a.date_atabar = '' or a.date_atabar is null) and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy )  and code_p not in (select code_p from p_Ev_Ahkam_Moshakhasat_show as c where  p_Ev_Ahkam_Moshakhasat_show.code_p=c.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and (c.vaziat=N'مرخصی پزشکی' or c.vaziat=N'مرخصی بدون حقوق')  and c.date_ejra<= @date_shoro and c.code_p not in ( select code_p from p_Ev_Ahkam_Moshakhasat_show as d where  c.code_p=d.code_p  and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and d.vaziat=N'برگشت از مرخصی'and   d.date_ejra<=@dat_payan and d.olaviat>c.olaviat ) )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan  and   ol.date_sodor<=@dat_payan  )  and  olaviat in (select max(olaviat) from p_Ev_Ahkam_Moshakhasat_show as ol where  p_Ev_Ahkam_Moshakhasat_show.code_p=ol.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy and ol.noe_hokm=N'حقوق' and    ol.date_ejra<=@dat_payan and   ol.date_sodor<=@dat_payan and (ol.date_atabar>=@date_shoro  or ol.date_atabar = '' or ol.date_atabar is null))  and code_p  in (select code_p from p_etlate_persnel_show as ep where    g_fal<>'1' and    ep.code_p=p_Ev_Ahkam_Moshakhasat_show.code_p and code_a= p_Ev_Ahkam_Moshakhasat_show.code_a and code_sh= p_Ev_Ahkam_Moshakhasat_show.code_sh and code_b= p_Ev_Ahkam_Moshakhasat_show.code_b and code_da= p_Ev_Ahkam_Moshakhasat_show.code_da and code_dy= p_Ev_Ahkam_Moshakhasat_show.code_dy   ) )
+GO
+
+CREATE VIEW [dbo].[print_nagdevagozarii_show]  AS SELECT        nagde_vagozari_daryafty1.code_gb as code_g_bankr, nagde_vagozari_daryafty1.code_kb as code_k_bankr, nagde_vagozari_daryafty1.code_mb as code_m_bankr, nagde_vagozari_daryafty1.code_tb as code_t_bankr,             nagde_vagozari_daryafty1.code_t2b as code_t2_bankr  , daryaft2.mablag_chek AS mablag_chek, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi AS date_chek,            daryaft2.sh_jari, zirgroh_vabaste.name_m AS namevabaste, daryaft2.id, shobe_show.name_k AS name_bank_shobe, nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code,             code_hasab.name_m AS name_bank_jari, CASE WHEN moshakhasat_bank.format_chap_chek IS NOT NULL THEN moshakhasat_bank.format_chap_chek ELSE '-1' END AS format_chap_chek,             nagde_vagozari_daryafty2.code_a, nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy,          daryaft2.SharhChek, zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel FROM            zirgroh_vabaste_Address RIGHT OUTER JOIN               zirgroh_vabaste ON zirgroh_vabaste_Address.code_dy = zirgroh_vabaste.code_dy AND zirgroh_vabaste_Address.code_da = zirgroh_vabaste.code_da AND         zirgroh_vabaste_Address.code_b = zirgroh_vabaste.code_b AND zirgroh_vabaste_Address.code_sh = zirgroh_vabaste.code_sh AND zirgroh_vabaste_Address.code_a = zirgroh_vabaste.code_a AND              zirgroh_vabaste_Address.salmali = zirgroh_vabaste.salmali AND zirgroh_vabaste_Address.code_m = zirgroh_vabaste.code_m AND           zirgroh_vabaste_Address.code_groh = zirgroh_vabaste.code_groh RIGHT OUTER JOIN             code_hasab INNER JOIN             nagde_vagozari_daryafty1 ON code_hasab.salmali = nagde_vagozari_daryafty1.salmali AND code_hasab.code_g = nagde_vagozari_daryafty1.code_gb AND                 code_hasab.code_k = nagde_vagozari_daryafty1.code_kb AND code_hasab.code_m = nagde_vagozari_daryafty1.code_mb AND                code_hasab.code_t = nagde_vagozari_daryafty1.code_tb AND code_hasab.code_t2 = nagde_vagozari_daryafty1.code_t2b AND             code_hasab.code_a = nagde_vagozari_daryafty1.code_a AND code_hasab.code_sh = nagde_vagozari_daryafty1.code_sh AND code_hasab.code_b = nagde_vagozari_daryafty1.code_b AND                code_hasab.code_da = nagde_vagozari_daryafty1.code_da AND code_hasab.code_dy = nagde_vagozari_daryafty1.code_dy RIGHT OUTER JOIN                   daryaft2tarikhtagir_show_max INNER JOIN             daryaft2 ON daryaft2tarikhtagir_show_max.id = daryaft2.id AND daryaft2tarikhtagir_show_max.salmali = daryaft2.salmali AND daryaft2tarikhtagir_show_max.code_d = daryaft2.code_d AND              daryaft2tarikhtagir_show_max.code_a = daryaft2.code_a AND daryaft2tarikhtagir_show_max.code_sh = daryaft2.code_sh AND daryaft2tarikhtagir_show_max.code_b = daryaft2.code_b AND                  daryaft2tarikhtagir_show_max.code_da = daryaft2.code_da AND daryaft2tarikhtagir_show_max.code_dy = daryaft2.code_dy INNER JOIN                nagde_vagozari_daryafty2 ON daryaft2.salmali = nagde_vagozari_daryafty2.salmali AND daryaft2.id = nagde_vagozari_daryafty2.id_chek AND                 daryaft2.code_a = nagde_vagozari_daryafty2.code_a AND daryaft2.code_sh = nagde_vagozari_daryafty2.code_sh AND daryaft2.code_b = nagde_vagozari_daryafty2.code_b AND                daryaft2.code_da = nagde_vagozari_daryafty2.code_da AND daryaft2.code_dy = nagde_vagozari_daryafty2.code_dy ON nagde_vagozari_daryafty1.salmali = nagde_vagozari_daryafty2.salmali AND               nagde_vagozari_daryafty1.code = nagde_vagozari_daryafty2.code AND              nagde_vagozari_daryafty1.code_a = nagde_vagozari_daryafty2.code_a AND nagde_vagozari_daryafty1.code_sh = nagde_vagozari_daryafty2.code_sh AND                 nagde_vagozari_daryafty1.code_b = nagde_vagozari_daryafty2.code_b AND nagde_vagozari_daryafty1.code_da = nagde_vagozari_daryafty2.code_da AND                 nagde_vagozari_daryafty1.code_dy = nagde_vagozari_daryafty2.code_dy LEFT OUTER JOIN               shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND               daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code ON             zirgroh_vabaste.code_dy = daryaft2.code_dy AND zirgroh_vabaste.code_da = daryaft2.code_da AND zirgroh_vabaste.code_b = daryaft2.code_b AND              zirgroh_vabaste.code_sh = daryaft2.code_sh AND zirgroh_vabaste.code_a = daryaft2.code_a AND zirgroh_vabaste.code_m = daryaft2.code_zv_h_a AND            zirgroh_vabaste.code_groh = daryaft2.code_gv_h_a AND zirgroh_vabaste.salmali = daryaft2.salmali LEFT OUTER JOIN        moshakhasat_bank ON nagde_vagozari_daryafty1.code_dy = moshakhasat_bank.code_dy AND nagde_vagozari_daryafty1.code_da = moshakhasat_bank.code_da AND         nagde_vagozari_daryafty1.code_b = moshakhasat_bank.code_b AND nagde_vagozari_daryafty1.code_sh = moshakhasat_bank.code_sh AND         nagde_vagozari_daryafty1.code_a = moshakhasat_bank.code_a AND nagde_vagozari_daryafty1.code_t2b = moshakhasat_bank.code_t2 AND       nagde_vagozari_daryafty1.code_tb = moshakhasat_bank.code_t AND nagde_vagozari_daryafty1.code_mb = moshakhasat_bank.code_m AND       nagde_vagozari_daryafty1.code_kb = moshakhasat_bank.code_k AND nagde_vagozari_daryafty1.code_gb = moshakhasat_bank.code_g AND         nagde_vagozari_daryafty1.salmali = moshakhasat_bank.salmali GROUP BY daryaft2.mablag_chek,nagde_vagozari_daryafty1.code_gb, nagde_vagozari_daryafty1.code_kb, nagde_vagozari_daryafty1.code_mb, nagde_vagozari_daryafty1.code_tb,   nagde_vagozari_daryafty1.code_t2b, daryaft2.sh_chek, daryaft2tarikhtagir_show_max.datetavafogi, daryaft2.sh_jari, zirgroh_vabaste.name_m, daryaft2.id, shobe_show.name_k,      nagde_vagozari_daryafty2.salmali, nagde_vagozari_daryafty2.code, code_hasab.name_m, moshakhasat_bank.format_chap_chek, nagde_vagozari_daryafty2.code_a,     nagde_vagozari_daryafty2.code_sh, nagde_vagozari_daryafty2.code_b, nagde_vagozari_daryafty2.code_da, nagde_vagozari_daryafty2.code_dy, daryaft2.SharhChek,    zirgroh_vabaste_Address.address, zirgroh_vabaste_Address.tel
+GO
+
+-- The code ALTERs this view at start once it has added CodeSEtebar; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[sanad] AS SELECT        sanad1.salmali, sanad1.code_s, sanad1.date_s, sanad1.sharh, sanad1.taraz, sanad1.sabt_m, sanad1.sabt_g, sanad1.sum_bad, sanad1.sum_bas, sanad1.ekhtalaf,       sanad2.r, sanad2.code_h, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_mh, sanad2.sharh_articl, sanad2.mab_bad,      sanad2.mab_bas, code_hasab.name_m, markaz_hazene.name_m AS name_ma, sanad1.id, isnull(sanad1.noe,0) as noe , CASE WHEN sanad2.mab_bad > 0 THEN 1 ELSE 2 END AS noe_bad_bas,       CASE WHEN sanad2.code_mh > 0 AND sanad2.code_zirgoroh > 0 THEN ltrim(rtrim(CAST(sanad2.code_h AS nvarchar(25)))) + CAST(sanad2.code_goroh AS nvarchar(10))     + CAST(sanad2.code_zirgoroh AS nvarchar(10)) ELSE sanad2.code_h END AS code_h_m, CASE WHEN sanad2.code_mh > 0 AND      sanad2.code_zirgoroh > 0 THEN zirgroh_vabaste.name_m ELSE code_hasab.name_m END AS name_h_m, sanad1.code_sal, sanad2.sh_atf, isnull(sanad2.noe_atf,'') as noe_atf, sanad2.shomare,      sanad2.dae_ch, sanad2.code_hd, sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.vagh, sanad1.code_a, sanad1.code_sh,    sanad1.code_b, sanad1.code_da, sanad1.code_dy, sanad2.chek, sanad2.sh_fish, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh,   zirgroh_vabaste.name_m AS name_vabaste,NULL AS [CodeSEtebar], dbo.sanad1.Atf   FROM            zirgroh_vabaste RIGHT OUTER JOIN    sanad2 ON zirgroh_vabaste.salmali = sanad2.salmali  AND zirgroh_vabaste.code_m3 = sanad2.code_m3  AND zirgroh_vabaste.code_m2 = sanad2.code_m2 AND zirgroh_vabaste.code_m1 = sanad2.code_m1 AND zirgroh_vabaste.code_m = sanad2.code_zirgoroh AND zirgroh_vabaste.code_groh = sanad2.code_goroh AND     zirgroh_vabaste.code_a = sanad2.code_a AND zirgroh_vabaste.code_sh = sanad2.code_sh AND zirgroh_vabaste.code_b = sanad2.code_b AND       zirgroh_vabaste.code_da = sanad2.code_da AND zirgroh_vabaste.code_dy = sanad2.code_dy LEFT OUTER JOIN     code_hasab ON sanad2.code_t2 = code_hasab.code_t2 AND sanad2.code_dy = code_hasab.code_dy AND sanad2.code_da = code_hasab.code_da AND    sanad2.code_b = code_hasab.code_b AND sanad2.code_sh = code_hasab.code_sh AND sanad2.code_a = code_hasab.code_a AND sanad2.salmali = code_hasab.salmali AND     sanad2.code_g = code_hasab.code_g AND sanad2.code_k = code_hasab.code_k AND sanad2.code_m = code_hasab.code_m AND    sanad2.code_t = code_hasab.code_t RIGHT OUTER JOIN   sanad1 ON sanad2.code_dy = sanad1.code_dy AND sanad2.code_da = sanad1.code_da AND sanad2.code_b = sanad1.code_b AND     sanad2.code_sh = sanad1.code_sh AND sanad2.code_a = sanad1.code_a AND sanad2.salmali = sanad1.salmali AND sanad2.code_s = sanad1.code_s LEFT OUTER JOIN     ertabat_markaz_hazeine ON sanad2.code_dy = ertabat_markaz_hazeine.code_dy AND sanad2.code_da = ertabat_markaz_hazeine.code_da AND        sanad2.code_b = ertabat_markaz_hazeine.code_b AND sanad2.code_sh = ertabat_markaz_hazeine.code_sh AND sanad2.code_a = ertabat_markaz_hazeine.code_a AND       sanad2.code_g = ertabat_markaz_hazeine.code_g AND sanad2.salmali = ertabat_markaz_hazeine.salmali AND sanad2.code_k = ertabat_markaz_hazeine.code_k AND      sanad2.code_m = ertabat_markaz_hazeine.code_m AND sanad2.code_t = ertabat_markaz_hazeine.code_t AND sanad2.code_mh = ertabat_markaz_hazeine.code_mh LEFT OUTER JOIN       markaz_hazene ON ertabat_markaz_hazeine.code_dy = markaz_hazene.code_dy AND ertabat_markaz_hazeine.code_da = markaz_hazene.code_da AND     ertabat_markaz_hazeine.code_b = markaz_hazene.code_b AND ertabat_markaz_hazeine.code_sh = markaz_hazene.code_sh AND   ertabat_markaz_hazeine.code_a = markaz_hazene.code_a AND ertabat_markaz_hazeine.salmali = markaz_hazene.salmali AND   ertabat_markaz_hazeine.code_mh = markaz_hazene.code_m
+GO
+
+CREATE VIEW [dbo].[sanad_kol] AS SELECT        sanad.salmali, sanad.code_s, sanad.date_s, sanad.sharh, sanad.taraz, sanad.sabt_m, sanad.sabt_g, sanad.sum_bad, sanad.sum_bas, sanad.ekhtalaf, sanad.r,                          sanad.code_h, sanad.code_g, sanad.code_k, sanad.code_m, sanad.code_t, sanad.code_mh, LTRIM(RTRIM(sanad.sharh_articl)) AS sharh_articl, sanad.mab_bad, sanad.mab_bas,                           sanad.name_m, sanad.id, sanad.noe, sanad.noe_bad_bas, sanad.code_h_m, sanad.name_h_m, sanad.code_sal, sanad.sh_atf, sanad.noe_atf, kol_hasab.code_h AS code_hk,                          LTRIM(RTRIM(kol_hasab.name_k)) AS name_k, moein_hasab.code_h AS code_hm, LTRIM(RTRIM(moein_hasab.name_m)) AS name_mh, sanad.name_m AS name_t, sanad.shomare, sanad.code_a,                          sanad.code_sh, sanad.code_b, sanad.code_da, sanad.code_dy, sanad.chek, sanad.sh_fish, sanad.code_t2, sanad.code_goroh, sanad.code_zirgoroh, tafsili_hasab.code_h AS code_ht,                         LTRIM(RTRIM(tafsili_hasab.name_t)) AS name_ht, LTRIM(RTRIM(sanad.name_vabaste)) AS name_vabaste, code_hasab.name_m AS name_h, sanad.Atf FROM            sanad INNER JOIN                        kol_hasab ON sanad.salmali = kol_hasab.salmali AND sanad.code_g = kol_hasab.code_g AND sanad.code_k = kol_hasab.code_k AND sanad.code_a = kol_hasab.code_a AND                       sanad.code_sh = kol_hasab.code_sh AND sanad.code_b = kol_hasab.code_b AND sanad.code_da = kol_hasab.code_da AND sanad.code_dy = kol_hasab.code_dy INNER JOIN                      moein_hasab ON sanad.salmali = moein_hasab.salmali AND sanad.code_g = moein_hasab.code_g AND sanad.code_k = moein_hasab.code_k AND                      sanad.code_m = moein_hasab.code_m AND sanad.code_a = moein_hasab.code_a AND sanad.code_sh = moein_hasab.code_sh AND sanad.code_b = moein_hasab.code_b AND                     sanad.code_da = moein_hasab.code_da AND sanad.code_dy = moein_hasab.code_dy LEFT OUTER JOIN                    code_hasab ON sanad.code_t2 = code_hasab.code_t2 AND sanad.code_dy = code_hasab.code_dy AND sanad.code_da = code_hasab.code_da AND                    sanad.code_b = code_hasab.code_b AND sanad.code_sh = code_hasab.code_sh AND sanad.code_a = code_hasab.code_a AND sanad.code_t = code_hasab.code_t AND                   sanad.code_m = code_hasab.code_m AND sanad.code_k = code_hasab.code_k AND sanad.code_g = code_hasab.code_g AND sanad.salmali = code_hasab.salmali LEFT OUTER JOIN                 tafsili_hasab ON sanad.code_dy = tafsili_hasab.code_dy AND sanad.code_da = tafsili_hasab.code_da AND sanad.code_b = tafsili_hasab.code_b AND                 sanad.code_sh = tafsili_hasab.code_sh AND sanad.code_a = tafsili_hasab.code_a AND sanad.salmali = tafsili_hasab.salmali AND sanad.code_g = tafsili_hasab.code_g AND                  sanad.code_k = tafsili_hasab.code_k AND sanad.code_m = tafsili_hasab.code_m AND sanad.code_t = tafsili_hasab.code_t
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT       budje_pishnahadi_daramad_show.name_m,                       CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli ,ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)* sahm_jari_m)/(@TagsimArgam*100) ),0)  AS sahm_jar_m , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jari_m)) / (@TagsimArgam*100)), 0) AS sahm_omrani_m , budje_pishnahadi_daramad_show.code_hm,  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                     budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                     budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                     budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                    budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                      budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                      budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND                      budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND                       budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND                       budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND                       budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm   HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int) AS SELECT     budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m,                      budje_pishnahadi_daramad_show.code_t, budje_pishnahadi_daramad_show.code_t2, budje_pishnahadi_daramad_show.code_hk,                     budje_pishnahadi_daramad_show.name_k, budje_pishnahadi_daramad_show.code_hm, budje_pishnahadi_daramad_show.name_m,                    budje_pishnahadi_daramad_show.code_ht, budje_pishnahadi_daramad_show.name_t, budje_pishnahadi_daramad_show.code_h_t2,                     budje_pishnahadi_daramad_show.name_t2, CASE WHEN (sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL                     THEN round((sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_p IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_p ELSE 0 END AS mab_boje_p,                    budje_pishnahadi_daramad_show.sahm_jari, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_m IS NOT NULL                     THEN budje_pishnahadi_daramad_show.mab_boje_m ELSE 0 END AS mab_boje_m,                    budje_pishnahadi_daramad_show.sahm_jari_m, CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem IS NOT NULL                    THEN budje_pishnahadi_daramad_show.mab_boje_motamem ELSE 0 END AS  mab_boje_motamem,                   budje_pishnahadi_daramad_show.sahm_jarie_motamem,CASE WHEN budje_pishnahadi_daramad_show.mab_boje_motamem_p IS NOT NULL                  THEN budje_pishnahadi_daramad_show.mab_boje_motamem_p ELSE 0 END AS  mab_boje_motamem_p,                 budje_pishnahadi_daramad_show.sahm_jarie_motamem_p FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN                sanad_jamA ( @dateAs,@dateTa )  as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND                 budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND                 budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND                 budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND                 budje_pishnahadi_daramad_show.code_t = sanad_jam.code_t AND                budje_pishnahadi_daramad_show.code_t2 = sanad_jam.code_t2 AND                budje_pishnahadi_daramad_show.code_a = sanad_jam.code_a AND               budje_pishnahadi_daramad_show.code_sh = sanad_jam.code_sh AND              budje_pishnahadi_daramad_show.code_b = sanad_jam.code_b AND             budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND          budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy WHERE    budje_pishnahadi_daramad_show.salmali =@sal and  (budje_pishnahadi_daramad_show.code_g = '7')   and  budje_pishnahadi_daramad_show.code_a = @code_a   and budje_pishnahadi_daramad_show.code_sh = @code_sh   and budje_pishnahadi_daramad_show.code_b = @code_b  and budje_pishnahadi_daramad_show.code_da = @code_da  and budje_pishnahadi_daramad_show.code_dy = @code_dy
+GO
+
+CREATE PROCEDURE [dbo].[Tafrigbodjetafsili]  ( @date_s_min char(10),@date_s_max char(10), @code_s_min int, @code_s_max int     )AS begin if @code_s_min > 0   begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,   serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,  serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,  serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,  serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,     serch_hasab_tafrig_tafzel.name_t2 FROM            sanad_kol FULL OUTER JOIN   serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND    sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR    sanad_kol.noe IS NULL)AND     sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t AND     sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND     sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali    and  sanad_kol.code_s between @code_s_min and @code_s_max  FULL OUTER JOIN    boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND      serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND     serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,     serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,      serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,         serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null  end  else  begin SELECT        serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.name_g, serch_hasab_tafrig_tafzel.code_g,  serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.code_t,  serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk, serch_hasab_tafrig_tafzel.name_m,    serch_hasab_tafrig_tafzel.code_hm, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, case when  SUM(sanad_kol.mab_bad) is null then 0 else  SUM(sanad_kol.mab_bad) end  AS mab_bad, case when  SUM(sanad_kol.mab_bas) is null then 0 else  SUM(sanad_kol.mab_bas) end AS mab_bas, boje_kol.sum_mande, serch_hasab_tafrig_tafzel.code_a,   serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b, serch_hasab_tafrig_tafzel.code_da,     serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2, serch_hasab_tafrig_tafzel.code_h_t2,    serch_hasab_tafrig_tafzel.name_t2  FROM            sanad_kol FULL OUTER JOIN  serch_hasab_tafrig_tafzel ON sanad_kol.code_t2 = serch_hasab_tafrig_tafzel.code_t2 AND sanad_kol.sabt_m = 1 AND   sanad_kol.code_dy = serch_hasab_tafrig_tafzel.code_dy AND sanad_kol.code_da = serch_hasab_tafrig_tafzel.code_da AND     sanad_kol.code_b = serch_hasab_tafrig_tafzel.code_b AND sanad_kol.code_sh = serch_hasab_tafrig_tafzel.code_sh AND  sanad_kol.code_a = serch_hasab_tafrig_tafzel.code_a AND sanad_kol.code_t = serch_hasab_tafrig_tafzel.code_t  AND ((sanad_kol.noe <> 1 AND sanad_kol.noe <> 2) OR  sanad_kol.noe IS NULL) AND  sanad_kol.code_m = serch_hasab_tafrig_tafzel.code_m AND sanad_kol.code_k = serch_hasab_tafrig_tafzel.code_k AND  sanad_kol.code_g = serch_hasab_tafrig_tafzel.code_g AND sanad_kol.salmali = serch_hasab_tafrig_tafzel.salmali     and  sanad_kol.date_s between @date_s_min and @date_s_max FULL OUTER JOIN  boje_kol ON serch_hasab_tafrig_tafzel.code_t2 = boje_kol.code_t2 AND serch_hasab_tafrig_tafzel.code_dy = boje_kol.code_dy AND    serch_hasab_tafrig_tafzel.code_da = boje_kol.code_da AND serch_hasab_tafrig_tafzel.code_b = boje_kol.code_b AND    serch_hasab_tafrig_tafzel.code_sh = boje_kol.code_sh AND serch_hasab_tafrig_tafzel.code_a = boje_kol.code_a AND    serch_hasab_tafrig_tafzel.code_t = boje_kol.code_t AND serch_hasab_tafrig_tafzel.code_m = boje_kol.code_m AND    serch_hasab_tafrig_tafzel.code_k = boje_kol.code_k AND serch_hasab_tafrig_tafzel.code_g = boje_kol.code_g AND   serch_hasab_tafrig_tafzel.salmali = boje_kol.salmali  GROUP BY serch_hasab_tafrig_tafzel.salmali, serch_hasab_tafrig_tafzel.code_g, serch_hasab_tafrig_tafzel.name_g,    serch_hasab_tafrig_tafzel.code_k, serch_hasab_tafrig_tafzel.name_k, serch_hasab_tafrig_tafzel.code_hk,   serch_hasab_tafrig_tafzel.code_m, serch_hasab_tafrig_tafzel.name_m, serch_hasab_tafrig_tafzel.code_hm,    serch_hasab_tafrig_tafzel.code_t, serch_hasab_tafrig_tafzel.name_t, serch_hasab_tafrig_tafzel.code_ht, boje_kol.sum_mande,   serch_hasab_tafrig_tafzel.code_a, serch_hasab_tafrig_tafzel.code_sh, serch_hasab_tafrig_tafzel.code_b,     serch_hasab_tafrig_tafzel.code_da, serch_hasab_tafrig_tafzel.code_dy, serch_hasab_tafrig_tafzel.code_t2,      serch_hasab_tafrig_tafzel.code_h_t2, serch_hasab_tafrig_tafzel.name_t2 having    serch_hasab_tafrig_tafzel.salmali is not null end end
+GO
+
+-- The code ALTERs this view at start once it has added Bakh, Gatae, Hoze, ShPelak; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[View_Khanevar_Zamin] AS SELECT        Table_ER_Zamin.Address, Table_ER_Khanevar_Afrad.CodeMelli, Table_ER_Zamin.Sanad, Table_ER_Zamin.Chah, Table_ER_Zamin.Karbari, Table_ER_Zamin.NoeZamin,   Table_ER_Zamin.Gharb, Table_ER_Zamin.Sharg, Table_ER_Zamin.Jonub, Table_ER_Zamin.Shomal, Table_ER_Khanevar_Afrad.CodeKhanevar, Table_ER_Khanevar_Afrad.Name,    Table_ER_Khanevar_Afrad.LastName, Table_ER_Zamin.code_dy, Table_ER_Zamin.Id, Table_ER_Khanevar_Afrad.Id AS IdFard, Table_ER_Khanevar_Afrad.Sarparast,    Table_ER_Zamin.Name AS NameTag, Table_ER_Zamin.LastName AS LastNameTag, Table_ER_Khanevar_Afrad.ShShenasname, Table_ER_Khanevar_Afrad.NamePedar,NULL AS [ShPelak],NULL AS [Bakh] , NULL AS [Gatae] , NULL AS [Hoze],Table_ER_Khanevar_Afrad.Id as IdKh  FROM            Table_ER_Khanevar_Afrad INNER JOIN   Table_ER_Zamin ON Table_ER_Khanevar_Afrad.Id = Table_ER_Zamin.Name AND Table_ER_Khanevar_Afrad.CodeKhanevar = Table_ER_Zamin.LastName AND  Table_ER_Khanevar_Afrad.code_dy = Table_ER_Zamin.code_dy
+GO
+
+-- Staff in service on @date_rooz (Shamsi yyyy/mm/dd): personel_motabar_mahane over that one day.
+-- Callers read code_p, code_estekhdam or code_estakhdam, sh_hokm and the organisation codes.
+CREATE PROCEDURE [dbo].[Persnel_motabar] (@date_rooz char(10)) AS
+SELECT code_p, name_k, olaviat, code_estekhdam, code_estekhdam AS code_estakhdam, sh_hokm, name_p, family_p,
+       date_ejra, date_sodor, code_a, code_sh, code_b, code_da, code_dy
+FROM dbo.personel_motabar_mahane(@date_rooz, @date_rooz)
+GO
+
+-- Leave balances carried over from fiscal year @code_salmali (D_Frm_Av_Morakhasi_Entegal binds
+-- code_p, name_p, name_karkard, mande_rooz, mande_saat, mande_dagige, code_morakhasi): the opening
+-- balances recorded for that year of the staff of employment type @code_estekhdam in service on
+-- @tarikhe_rooz, for the leave types in force (morakhasi types that carry over).
+CREATE PROCEDURE [dbo].[Mande] (@tarikhe_rooz char(10), @sal_rooz int, @mah_rooz int, @code_salmali int,
+    @code_estekhdam int, @morakhasiha nvarchar(4000), @code_salmali_entekhabi int) AS
+SELECT p.code_p, p.name_p + ' ' + p.family_p AS name_p, m.name_karkard,
+       SUM(CAST(a.rooz AS int)) AS mande_rooz, SUM(CAST(a.saat AS int)) AS mande_saat,
+       SUM(CAST(a.dagige AS int)) AS mande_dagige,
+       m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
+FROM dbo.p_av_morakhasie_avale_dore AS a
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
+WHERE a.salmali = @code_salmali
+  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikhe_rooz, @tarikhe_rooz) AS t
+        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy)
+GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
+GO
+
+-- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
+-- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
+-- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
+-- @code_g1/@code_k1 .. @code_g2/@code_k2.
+CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
+    @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
+    @code_g2 int, @code_k2 int) AS
+SELECT k.code_g, k.code_k, k.name_k,
+       (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
+       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
+       (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
+FROM dbo.kol_hasab AS k
+WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.code_b = @code_b AND k.code_da = @code_da AND k.code_dy = @code_dy
+  AND (@noe = 0 OR (k.code_g * 1000 + k.code_k >= @code_g1 * 1000 + @code_k1 AND k.code_g * 1000 + k.code_k <= @code_g2 * 1000 + @code_k2))
+GO
+
+-- The chart of accounts of fiscal year @salmali (account pickers of Miritor:
+-- Form_entakhab_hasab_asli_vabaste12 filters code_g, salmali and the organisation codes).
+CREATE FUNCTION [dbo].[code_hasabF] (@salmali int, @code_dy nvarchar(50)) RETURNS table AS RETURN (
+SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.name_m, c.salmali, c.noe_vabaste,
+       c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
+FROM dbo.code_hasab AS c WHERE c.salmali = @salmali)
+GO
+
+-- Accounts of fiscal year @salmali with the subsidiary (vabaste) accounts linked to them
+-- (Form_sanad_ha1Del, mivirel's purchase request): code_hv/name_hv are the linked subgroup's code and
+-- name, code_groh/code_zirgroh its group and subgroup.
+CREATE FUNCTION [dbo].[Code_hasabAll] (@salmali int) RETURNS table AS RETURN (
+SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.salmali, e.code_groh, e.code_zirgroh,
+       z.code_m AS code_hv, z.name_m AS name_hv, c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
+FROM dbo.code_hasab AS c
+     INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.salmali = c.salmali AND e.code_g = c.code_g AND e.code_k = c.code_k
+        AND e.code_m = c.code_m AND e.code_t = c.code_t AND e.code_t2 = c.code_t2 AND e.code_a = c.code_a
+        AND e.code_sh = c.code_sh AND e.code_b = c.code_b AND e.code_da = c.code_da AND e.code_dy = c.code_dy
+     INNER JOIN dbo.zirgroh_vabaste AS z ON z.salmali = e.salmali AND z.code_groh = e.code_groh AND z.code_m = e.code_zirgroh
+        AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy
+WHERE c.salmali = @salmali)
+GO
+
+-- Leave balances of fiscal year @salmali for the carry-over grid (D_Frm_Av_Morakhasi_Entegal binds
+-- code_p, name_p, name_karkard, mande_rooz/saat/dagige, code_morakhasi) of staff of employment type
+-- @code_estekhdam in service on @tarikh.
+CREATE FUNCTION [dbo].[morakhasi_entegal_dg_show] (@tarikh char(10), @salmali int, @sal int, @mah int, @code_estekhdam int)
+RETURNS table AS RETURN (
+SELECT p.code_p, p.name_p + N' ' + p.family_p AS name_p, m.name_karkard, CAST(a.rooz AS int) AS mande_rooz,
+       CAST(a.saat AS int) AS mande_saat, CAST(a.dagige AS int) AS mande_dagige, m.code_morakhasi, a.code_a, a.code_sh, a.code_b, a.code_da, a.code_dy
+FROM dbo.p_av_morakhasie_avale_dore AS a
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = a.code_p AND p.code_a = a.code_a AND p.code_sh = a.code_sh AND p.code_b = a.code_b AND p.code_da = a.code_da AND p.code_dy = a.code_dy
+     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = a.code_morakhasi AND m.code_a = a.code_a AND m.code_sh = a.code_sh AND m.code_b = a.code_b AND m.code_da = a.code_da AND m.code_dy = a.code_dy
+WHERE a.salmali = @salmali
+  AND p.code_p IN (SELECT t.code_p FROM dbo.personel_motabar_mahane(@tarikh, @tarikh) AS t
+        WHERE t.code_estekhdam = @code_estekhdam AND t.code_a = p.code_a AND t.code_sh = p.code_sh AND t.code_b = p.code_b AND t.code_da = p.code_da AND t.code_dy = p.code_dy))
+GO
+
+-- Current-expense budget of the budget forms (Form_Budget_Pishnahadi_Hazine_Jari99): the rows of
+-- budje_pishnahadi_hazinejari_show, which calriro reshapes by year at start.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_show] (@code_sal_gabl int, @code_sal_magabl int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
+-- The same for the council's (shora) budget form, with the year before @sal.
+CREATE FUNCTION [dbo].[budje_pishnahadi_hazinejari_f_showShora] (@code_sal_gabl int, @code_sal_magabl int, @sal int, @TagsimArgam int, @testmohasebe int)
+RETURNS table AS RETURN (
+SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl,
+       b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
+       b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
+CREATE  FUNCTION [dbo].[budje_pishnahadi_daramad_f_show](@code_sal_gabl int,@code_sal_magabl int,@sal int,@TagsimArgam int,@testmohasebe int ) RETURNS table as return (  SELECT     code_h_t2, name_t2, CASE WHEN mab_p_v_g_dore_gabl > ' 0'  or @testmohasebe ='0'  THEN mab_p_v_g_dore_gabl ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_dore_gabl , CASE WHEN mab_p_b_m_dore_gabl > ' 0' or @testmohasebe ='0'  THEN mab_p_b_m_dore_gabl ELSE (select mab_boje_m from budje_pishnahadi_daramad where  code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_b_m_dore_gabl , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_sa_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_sa_mabna_baravord , CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_noh_mabna_baravord , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0'  or @testmohasebe ='0' THEN mab_p_v_g_sa_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl   and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END+ CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END as sum_mab_p_v_g ,salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy , mab_boje_p, sahm_jari, mab_boje_m, sahm_jari_m, mab_boje_motamem, sahm_jarie_motamem FROM         dbo.budje_pishnahadi_daramad_show AS a)
+GO
+
+CREATE VIEW [dbo].[daryaft_show_kol] AS SELECT        daryaft2.salmali, daryaft2.code_d, isnull( daryaft1.date ,daryaft2.date_daryaft) as date, daryaft1.sharh, daryaft1.sanad, daryaft1.falag, daryaft2.r, daryaft1.nagde, daryaft1.code_g_daryaftkonande,                          daryaft1.code_k_daryaftkonande, daryaft1.code_m_daryaftkonande, daryaft1.code_t_daryaftkonande, daryaft1.code_t2_daryaftkonande, daryaft1.code_gv_daryaftkonande,                          daryaft1.code_zv_daryaftkonande, daryaft1.code_g_daramad, daryaft1.code_k_daramad, daryaft1.code_m_daramad, daryaft1.code_t_daramad, daryaft1.code_t2_daramad,                          daryaft1.code_gv_daramad, daryaft1.code_zv_daramad, daryaft1.mablag_nagd, daryaft1.sh_phish, daryaft2.mablag_chek, daryaft2.sh_chek, daryaft2.date_chek, daryaft2.sh_jari,                          daryaft2.code_bank_shobe, nagde_vagozari_bank_max.code_g_daramad AS code_g_daramad_r, nagde_vagozari_bank_max.code_k_daramad AS code_k_daramad_r,                          nagde_vagozari_bank_max.code_m_daramad AS code_m_daramad_r, nagde_vagozari_bank_max.code_t_daramad AS code_t_daramad_r, nagde_vagozari_bank_max.code_t2_daramad AS code_t2_daramad_r,                          daryaft2.code_g_h_a, daryaft2.code_k_h_a, daryaft2.code_m_h_a, daryaft2.code_t_h_a, daryaft2.code_t2_h_a, daryaft2.code_gv_h_a, daryaft2.code_zv_h_a, daryaft2.code_g_t_a,                          daryaft2.code_k_t_a, daryaft2.code_m_t_a, daryaft2.code_t_t_a, daryaft2.code_t2_t_a, daryaft2.code_gv_t_a, daryaft2.code_zv_t_a, daryaft2.shomare_parvand,                         CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_daramad, nagde_vagozari_bank_max.code_h_daramd AS code_h_daramad_r,                          nagde_vagozari_bank_max.name_h_daramad AS name_h_daramad_r, code_hasab_3.code_h AS code_h_h_a, code_hasab_3.name_m AS name_h_h_a, CAST(zirgroh_vabaste_2.code_groh AS nvarchar(10))                          + CAST(zirgroh_vabaste_2.code_m AS nvarchar(10)) AS code_h_zv_h_a, zirgroh_vabaste_2.name_m AS name_h_zv_h_a, code_hasab_4.code_h AS code_h_t_a, code_hasab_4.name_m AS name_h_t_a,                          CAST(zirgroh_vabaste_3.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste_3.code_m AS nvarchar(10)) AS code_h_zv_t_a, zirgroh_vabaste_3.name_m AS name_h_zv_t_a, daryaft2.noe_chek,                           shobe_show.name_b + N' - ' + shobe_show.name AS name_bank_shobe, daryaft1.shomare_parvand1, daryaft2.id, daryaft2.noe, daryaft2.saheb_chek,                          nagde_vagozari_bank_max.code_g_bankr AS code_g_bank, nagde_vagozari_bank_max.code_k_bankr AS code_k_bank, nagde_vagozari_bank_max.code_m_bankr AS code_m_bank,                           nagde_vagozari_bank_max.code_t_bankr AS code_t_bank, nagde_vagozari_bank_max.code_t2_bankr AS code_t2_bank, daryaft2.vaziat, daryaft2.vaziat_farsi, daryaft2tarikhtagir_show_max.datetavafogi,                           nagde_vagozari_bank_max.code_h_bank, nagde_vagozari_bank_max.name_h_bank, daryaft2.salmali_aval, daryaft2.IdNagde, daryaft2.sabt, daryaft2.flag, daryaft2.date_daryaft,                          CASE WHEN nagde_vagozari_bank_max.id_r IS NOT NULL THEN nagde_vagozari_bank_max.id_r ELSE 0 END AS id_r, nagde_vagozari_bank_max.code_gv_daramad AS code_gv_daramad_r,                          nagde_vagozari_bank_max.code_zv_daramad AS code_zv_daramad_r, daryaft2.code_a, daryaft2.code_sh, daryaft2.code_b, daryaft2.code_da, daryaft2.code_dy, daryaft2.SharhChek,                           daryaft2.noe_chekA, daryaft2.IdKh, daryaft2.IdDa, daryaft2.IdVo, daryaft2.IdNe   FROM            daryaft1 RIGHT OUTER JOIN                         daryaft2 ON daryaft1.code_dy = daryaft2.code_dy AND daryaft1.code_da = daryaft2.code_da AND daryaft1.code_b = daryaft2.code_b AND daryaft1.code_sh = daryaft2.code_sh AND                         daryaft1.code_a = daryaft2.code_a AND daryaft1.salmali = daryaft2.salmali AND daryaft1.code_d = daryaft2.code_d LEFT OUTER JOIN                         zirgroh_vabaste AS zirgroh_vabaste_2 ON daryaft2.code_dy = zirgroh_vabaste_2.code_dy AND daryaft2.code_da = zirgroh_vabaste_2.code_da AND daryaft2.code_b = zirgroh_vabaste_2.code_b AND                          daryaft2.code_sh = zirgroh_vabaste_2.code_sh AND daryaft2.code_a = zirgroh_vabaste_2.code_a AND daryaft2.salmali = zirgroh_vabaste_2.salmali AND                         daryaft2.code_gv_h_a = zirgroh_vabaste_2.code_groh AND daryaft2.code_zv_h_a = zirgroh_vabaste_2.code_m LEFT OUTER JOIN                        code_hasab AS code_hasab_3 ON daryaft2.code_dy = code_hasab_3.code_dy AND daryaft2.code_da = code_hasab_3.code_da AND daryaft2.code_b = code_hasab_3.code_b AND                         daryaft2.code_sh = code_hasab_3.code_sh AND daryaft2.code_a = code_hasab_3.code_a AND daryaft2.salmali = code_hasab_3.salmali AND daryaft2.code_g_h_a = code_hasab_3.code_g AND                        daryaft2.code_k_h_a = code_hasab_3.code_k AND daryaft2.code_m_h_a = code_hasab_3.code_m AND daryaft2.code_t_h_a = code_hasab_3.code_t AND                         daryaft2.code_t2_h_a = code_hasab_3.code_t2 LEFT OUTER JOIN                         daryaft2tarikhtagir_show_max ON daryaft2.code_dy = daryaft2tarikhtagir_show_max.code_dy AND daryaft2.code_da = daryaft2tarikhtagir_show_max.code_da AND                         daryaft2.code_b = daryaft2tarikhtagir_show_max.code_b AND daryaft2.code_sh = daryaft2tarikhtagir_show_max.code_sh AND daryaft2.code_a = daryaft2tarikhtagir_show_max.code_a AND                         daryaft2.id = daryaft2tarikhtagir_show_max.id AND daryaft2.salmali = daryaft2tarikhtagir_show_max.salmali AND daryaft2.code_d = daryaft2tarikhtagir_show_max.code_d LEFT OUTER JOIN                         nagde_vagozari_bank_max ON daryaft2.code_dy = nagde_vagozari_bank_max.code_dy AND daryaft2.code_da = nagde_vagozari_bank_max.code_da AND                          daryaft2.code_b = nagde_vagozari_bank_max.code_b AND daryaft2.code_sh = nagde_vagozari_bank_max.code_sh AND daryaft2.code_a = nagde_vagozari_bank_max.code_a AND                          daryaft2.IdNagde = nagde_vagozari_bank_max.id_r AND daryaft2.salmali = nagde_vagozari_bank_max.salmali AND daryaft2.id = nagde_vagozari_bank_max.id LEFT OUTER JOIN                        code_hasab AS code_hasab_4 ON daryaft2.code_dy = code_hasab_4.code_dy AND daryaft2.code_da = code_hasab_4.code_da AND daryaft2.code_b = code_hasab_4.code_b AND                         daryaft2.code_sh = code_hasab_4.code_sh AND daryaft2.code_a = code_hasab_4.code_a AND daryaft2.code_t2_t_a = code_hasab_4.code_t2 AND daryaft2.code_t_t_a = code_hasab_4.code_t AND                        daryaft2.code_m_t_a = code_hasab_4.code_m AND daryaft2.code_k_t_a = code_hasab_4.code_k AND daryaft2.code_g_t_a = code_hasab_4.code_g AND                        daryaft2.salmali = code_hasab_4.salmali LEFT OUTER JOIN                       code_hasab ON daryaft2.code_dy = code_hasab.code_dy AND daryaft2.code_da = code_hasab.code_da AND daryaft2.code_b = code_hasab.code_b AND                        daryaft2.code_sh = code_hasab.code_sh AND daryaft2.code_a = code_hasab.code_a AND daryaft2.salmali = code_hasab.salmali AND daryaft2.code_t2_bank = code_hasab.code_t2 AND                        daryaft2.code_t_bank = code_hasab.code_t AND daryaft2.code_m_bank = code_hasab.code_m AND daryaft2.code_k_bank = code_hasab.code_k AND                        daryaft2.code_g_bank = code_hasab.code_g LEFT OUTER JOIN                       zirgroh_vabaste AS zirgroh_vabaste_3 ON daryaft2.code_dy = zirgroh_vabaste_3.code_dy AND daryaft2.code_da = zirgroh_vabaste_3.code_da AND daryaft2.code_b = zirgroh_vabaste_3.code_b AND                         daryaft2.code_sh = zirgroh_vabaste_3.code_sh AND daryaft2.code_a = zirgroh_vabaste_3.code_a AND daryaft2.code_zv_t_a = zirgroh_vabaste_3.code_m AND                         daryaft2.code_gv_t_a = zirgroh_vabaste_3.code_groh AND daryaft2.salmali = zirgroh_vabaste_3.salmali FULL OUTER JOIN                        shobe_show ON daryaft2.code_dy = shobe_show.code_dy AND daryaft2.code_da = shobe_show.code_da AND daryaft2.code_b = shobe_show.code_ba AND                         daryaft2.code_sh = shobe_show.code_sha AND daryaft2.code_a = shobe_show.code_a AND daryaft2.code_bank_shobe = shobe_show.code  WHERE        (daryaft2.r > '0') AND (daryaft2.r IS NOT NULL)
 GO
 

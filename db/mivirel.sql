@@ -424,8 +424,8 @@ CREATE TABLE [dbo].[date] (
 GO
 
 CREATE TABLE [dbo].[entagal_amval1] (
-    [salmali] int NULL,
-    [id] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
     [Date] char(10) NULL,
     [CodeKMabda] nvarchar(50) NULL,
     [CodeMMabda] nvarchar(50) NULL,
@@ -433,17 +433,19 @@ CREATE TABLE [dbo].[entagal_amval1] (
     [CodeMMagsad] nvarchar(50) NULL,
     [sharh] nvarchar(500) NULL,
     [falag] char(1) NULL,
-    [Sabt] bit NULL DEFAULT ((0))
+    [Sabt] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval1] PRIMARY KEY ([salmali], [id])
 )
 GO
 
 CREATE TABLE [dbo].[entagal_amval2] (
-    [salmali] int NULL,
-    [id] int NULL,
-    [r] int NULL,
+    [salmali] int NOT NULL,
+    [id] int NOT NULL,
+    [r] int NOT NULL,
     [CodeKTahvilgirande] int NULL DEFAULT ((0)),
     [CodeMTahvilgirande] int NULL DEFAULT ((0)),
-    [IdAmval] int NULL DEFAULT ((0))
+    [IdAmval] int NULL DEFAULT ((0)),
+    CONSTRAINT [PK_entagal_amval2] PRIMARY KEY ([salmali], [id], [r])
 )
 GO
 
@@ -658,13 +660,14 @@ CREATE TABLE [dbo].[falag_form] (
 GO
 
 CREATE TABLE [dbo].[forosh_amval] (
-    [code_f] int NULL,
-    [salmali] int NULL,
+    [code_f] int NOT NULL,
+    [salmali] int NOT NULL,
     [date_f] nvarchar(10) NULL,
     [sh_amval] numeric(12, 0) NULL,
     [Mab] numeric(18, 0) NULL,
     [sh_soratjalase] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL
+    [sharh] nvarchar(500) NULL,
+    CONSTRAINT [PK_forosh_amval] PRIMARY KEY ([code_f], [salmali])
 )
 GO
 
@@ -1075,7 +1078,10 @@ CREATE TABLE [dbo].[pardakht2] (
     [salmali] int NULL,
     [code_d] int NULL DEFAULT ((0)),
     [r] int NULL,
-    [shomare_parvand] nvarchar(50) NULL,
+    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [sh_chek] nvarchar(50) NULL,
+    [date_chek] nvarchar(10) NULL,
+    [sh_jari] nvarchar(50) NULL,
     [code_g_h_a] int NULL DEFAULT ((0)),
     [code_k_h_a] nvarchar(50) NULL,
     [code_m_h_a] nvarchar(50) NULL,
@@ -1090,27 +1096,7 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_t2_t_a] nvarchar(50) NULL,
     [code_gv_t_a] nvarchar(50) NULL,
     [code_zv_t_a] nvarchar(50) NULL,
-    [code_m1_t_a] nvarchar(50) NULL,
-    [code_m2_t_a] nvarchar(50) NULL,
-    [code_m3_t_a] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [noe] smallint NULL DEFAULT ((0)),
-    [vaziat] nvarchar(50) NULL,
-    [vaziat_farsi] nvarchar(50) NULL,
-    [code_bank_shobe] nvarchar(50) NULL,
-    [code_p] nvarchar(20) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [code_bank] nvarchar(50) NULL,
-    [name_bank] nvarchar(200) NULL,
-    [code_chek] nvarchar(50) NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
-    [mablag_chek] numeric(15, 0) NULL DEFAULT ((0)),
+    [shomare_parvand] nvarchar(50) NULL,
     [noe_chek] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
     [flag] bit NULL DEFAULT ((0)),
@@ -1119,22 +1105,39 @@ CREATE TABLE [dbo].[pardakht2] (
     [code_m_bank] nvarchar(50) NULL,
     [code_t_bank] nvarchar(50) NULL,
     [code_t2_bank] nvarchar(50) NULL,
+    [noe] smallint NULL DEFAULT ((0)),
     [salmali_aval] nvarchar(50) NULL,
     [saheb_chek] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL,
+    [vaziat_farsi] nvarchar(50) NULL,
     [IdNagde] int NULL DEFAULT ((0)),
     [date_daryaft] nvarchar(10) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
     [SharhChek] nvarchar(500) NULL,
     [m1] int NULL DEFAULT ((0)),
     [m2] int NULL DEFAULT ((0)),
     [m3] int NULL DEFAULT ((0)),
+    [code_bank_shobe] nvarchar(50) NULL,
     [code_m1_h_a] nvarchar(50) NULL,
     [code_m2_h_a] nvarchar(50) NULL,
     [code_m3_h_a] nvarchar(50) NULL,
     [code_m1_daramad] nvarchar(50) NULL,
     [code_m2_daramad] nvarchar(50) NULL,
     [code_m3_daramad] nvarchar(50) NULL,
+    [code_m1_t_a] nvarchar(50) NULL,
+    [code_m2_t_a] nvarchar(50) NULL,
+    [code_m3_t_a] nvarchar(50) NULL,
     [darvach] nvarchar(150) NULL,
     [vaziatghabl] nvarchar(50) NULL,
+    [code_p] nvarchar(20) NULL,
+    [code_bank] nvarchar(50) NULL,
+    [name_bank] nvarchar(200) NULL,
+    [code_chek] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [mab_chek] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
@@ -1167,7 +1170,7 @@ CREATE TABLE [dbo].[pardakht3] (
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
     [babat] nvarchar(50) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1337,7 +1340,7 @@ CREATE TABLE [dbo].[sharcat] (
     [countd] varbinary(max) NULL,
     [GT] varbinary(max) NULL,
     [DT] varbinary(max) NULL,
-    [id] int NULL DEFAULT ((0))
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -1365,28 +1368,26 @@ GO
 
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [d_s_kh] nvarchar(50) NULL,
     [ramze] nvarchar(50) NULL,
-    [sal] int NULL,
+    [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [kala] bit NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
     [shercat] nvarchar(50) NULL,
     [sal_mali] nvarchar(50) NULL,
     [anbar] nvarchar(50) NULL,
     [vahed] nvarchar(50) NULL,
+    [kala] bit NULL,
     [hasab] nvarchar(50) NULL,
     [tarif_karbar] nvarchar(50) NULL,
     [takhir_ramz] nvarchar(50) NULL,
+    [tahia_poshtiban] nvarchar(50) NULL,
+    [bazyabi_poshtiban] nvarchar(50) NULL,
     [bazkardan_gofl] nvarchar(50) NULL,
     [gabz_riali] nvarchar(50) NULL,
     [havale_riali] nvarchar(50) NULL,
     [entagal_anbar] nvarchar(50) NULL,
     [gabz_amval] nvarchar(50) NULL,
+    [havale_amval] nvarchar(50) NULL,
+    [forosh_amval] nvarchar(50) NULL,
     [mojode_aval] nvarchar(50) NULL,
     [kardaks] nvarchar(50) NULL,
     [gozaresh_anbardari] nvarchar(50) NULL,
@@ -1397,7 +1398,9 @@ CREATE TABLE [dbo].[vorod] (
     [entagalamval] nvarchar(50) NULL,
     [DarkhastKar] nvarchar(50) NULL,
     [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL
+    [DarkhastKala] nvarchar(50) NULL,
+    [d_s_kh] nvarchar(50) NULL,
+    [sal] int NULL DEFAULT ((0))
 )
 GO
 
@@ -1424,41 +1427,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [PrintOragM] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
     [Darsadkhak] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_date_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_m] (
-    [sh_chek] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[chek_kol_sh] (
-    [date_chek] nvarchar(10) NULL,
-    [salmali] int NULL,
-    [sh_chek] nvarchar(50) NULL,
-    [mablag] numeric(18, 0) NULL,
-    [Vazeyat] nvarchar(20) NULL
 )
 GO
 
@@ -1489,20 +1457,6 @@ CREATE TABLE [dbo].[daftar_amval] (
     [sh_soratjalase] nvarchar(50) NULL,
     [Mab] numeric(18, 0) NULL,
     [mojode] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftarrozname] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr3] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Expr2] nvarchar(50) NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sabt_gati] int NULL,
-    [code] numeric(18, 0) NULL
 )
 GO
 
@@ -1546,18 +1500,6 @@ CREATE TABLE [dbo].[mab_kardaks1] (
 )
 GO
 
-CREATE TABLE [dbo].[moro_pardakht] (
-    [code_p] nvarchar(20) NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[moror_daryaft] (
-    [code_d] int NULL,
-    [salmali] int NULL
-)
-GO
-
 CREATE TABLE [dbo].[moshakhasat_b] (
     [name_b] nvarchar(200) NULL,
     [name_sh] nvarchar(200) NULL,
@@ -1569,79 +1511,110 @@ CREATE TABLE [dbo].[moshakhasat_b] (
 )
 GO
 
-CREATE TABLE [dbo].[rozname_moin] (
-    [Expr1] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [Expr2] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [Date] char(10) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_hasab] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[sanad_1] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [salmali] int NULL
-)
-GO
-
-CREATE TABLE [dbo].[yaft_sanad_kol] (
-    [mablag_bad] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [mablag_bas] numeric(18, 0) NULL,
-    [code_s] int NULL,
-    [r] int NULL,
-    [Date] char(10) NULL,
-    [code_hasab] int NULL,
-    [name2] nvarchar(200) NULL,
-    [sharh_artical] nvarchar(500) NULL,
-    [code] numeric(18, 0) NULL,
-    [code2] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Sabt] bit NULL,
-    [sh_atf] int NULL,
-    [noe_atf] nvarchar(50) NULL,
-    [sabt_gati] int NULL
-)
-GO
-
-CREATE VIEW [dbo].[daftar_anbar]  AS  SELECT     g_anbar.salmali, g_anbar.code_a, g_anbar.name, g_anbar.code_g, isnull(g_anbar.date,'') AS date_g, g_anbar.code_k,       g_anbar.code_g_k, g_anbar.code_m_k, g_anbar.name2, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g,      g_anbar.sh_darkhast, havale_a.code_h, isnull(havale_a.date,'') AS date_h, havale_a.tadad AS tadad_h, havale_a.mab_v AS mab_v_h,      2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.r, g_anbar.date  FROM         g_anbar INNER JOIN      havale_a ON g_anbar.salmali = havale_a.salmali AND g_anbar.code_a = havale_a.code_a AND       g_anbar.code_g = havale_a.sh_gabz_r AND g_anbar.noe = 'a' AND havale_a.noe = 'a' AND       g_anbar.tadad = havale_a.tadad AND g_anbar.code_g_k = havale_a.code_k_k AND       g_anbar.code_m_k = havale_a.code_m_k  UNION  SELECT     g_anbar_1.salmali, g_anbar_1.code_a, g_anbar_1.name AS name_a, g_anbar_1.code_g,isnull( g_anbar_1.date,'') AS date_g, g_anbar_1.code_k,       g_anbar_1.code_g_k, g_anbar_1.code_m_k, g_anbar_1.name2 AS name_k, g_anbar_1.tadad AS tadad_g, g_anbar_1.mab_v AS mab_v_g,      g_anbar_1.sh_darkhast, havale_a_1.code_h, isnull(havale_a_1.date,'') AS date_h, havale_a_1.tadad AS tadad_h, havale_a_1.mab_v AS mab_v_h, 1 AS sath,        havale_a_1.code_m_m, havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, g_anbar_1.r, g_anbar_1.date  FROM         g_anbar AS g_anbar_1 LEFT OUTER JOIN    havale_a AS havale_a_1 ON g_anbar_1.noe = havale_a_1.noe AND g_anbar_1.salmali = havale_a_1.salmali AND       g_anbar_1.code_a = havale_a_1.code_a AND g_anbar_1.code_g = havale_a_1.sh_gabz_r  WHERE     (havale_a_1.code_h IS NULL) AND (g_anbar_1.noe = 'a')  UNION  SELECT     havale_a_2.salmali, havale_a_2.code_a, havale_a_2.name_a, g_anbar_2.code_g, isnull(g_anbar_2.date,'') AS date_g, havale_a_2.code_h_k,             havale_a_2.code_k_k, havale_a_2.code_m_k, havale_a_2.name_k, g_anbar_2.tadad AS tadad_g, g_anbar_2.mab_v AS mab_v_g,             g_anbar_2.sh_darkhast, havale_a_2.code_h, isnull(havale_a_2.date,'') AS date_h, havale_a_2.tadad AS tadad_h, havale_a_2.mab_v AS mab_v_h, 3 AS sath,             havale_a_2.code_m_m, havale_a_2.name_m, havale_a_2.code_m_t, havale_a_2.name_t, havale_a_2.r, havale_a_2.date  FROM         g_anbar AS g_anbar_2 RIGHT OUTER JOIN      havale_a AS havale_a_2 ON g_anbar_2.noe = havale_a_2.noe AND g_anbar_2.salmali = havale_a_2.salmali AND       g_anbar_2.code_a = havale_a_2.code_a AND g_anbar_2.code_g = havale_a_2.sh_gabz_r   WHERE     (g_anbar_2.code_g IS NULL) AND (havale_a_2.noe = 'a')
-GO
-
-CREATE VIEW [dbo].[entagal_amval_show] AS SELECT        entagal_amval1.salmali, entagal_amval1.Id, entagal_amval1.Date, entagal_amval1.CodeKMabda, entagal_amval1.CodeMMabda,      hasab_moein_2.code_h AS code_h_Mabda, hasab_moein_2.name2 AS name_h_Mabda, entagal_amval1.CodeKMagsad,      entagal_amval1.CodeMMagsad, hasab_moein_1.code_h AS code_h_Magsad, hasab_moein_1.name2 AS name_h_Magdad, entagal_amval1.falag,     entagal_amval1.sabt, entagal_amval2.r, entagal_amval2.CodeKTahvilgirande, entagal_amval2.CodeMTahvilgirande,      hasab_moein.code_h AS code_h_Tahvilgirande, hasab_moein.name2 AS name_h_Tahvilgirande, entagal_amval2.IdAmval,     Kala_entagal_amval_show.code_h_k, Kala_entagal_amval_show.name_k, Kala_entagal_amval_show.code_k_k,      Kala_entagal_amval_show.code_m_k, Kala_entagal_amval_show.mab_v, Kala_entagal_amval_show.vahad,   CASE WHEN Kala_entagal_amval_show.mab_v > 0 THEN 1 ELSE 0 END AS tadad, Kala_entagal_amval_show.mab_v AS mablag_k,   entagal_amval1.sharh FROM            Kala_entagal_amval_show RIGHT OUTER JOIN     entagal_amval2 ON Kala_entagal_amval_show.sh_amval = entagal_amval2.IdAmval LEFT OUTER JOIN     hasab_moein ON entagal_amval2.salmali = hasab_moein.salmali AND entagal_amval2.CodeKTahvilgirande = hasab_moein.code1 AND     entagal_amval2.CodeMTahvilgirande = hasab_moein.code2 RIGHT OUTER JOIN     entagal_amval1 LEFT OUTER JOIN    hasab_moein AS hasab_moein_2 ON entagal_amval1.salmali = hasab_moein_2.salmali AND      entagal_amval1.CodeKMabda = hasab_moein_2.code1 AND entagal_amval1.CodeMMabda = hasab_moein_2.code2 LEFT OUTER JOIN    hasab_moein AS hasab_moein_1 ON entagal_amval1.salmali = hasab_moein_1.salmali AND    entagal_amval1.CodeKMagsad = hasab_moein_1.code1 AND entagal_amval1.CodeMMagsad = hasab_moein_1.code2 ON    entagal_amval2.Id = entagal_amval1.Id AND entagal_amval2.salmali = entagal_amval1.salmali
-GO
-
-CREATE VIEW [dbo].[forosh_amval_show] AS SELECT        forosh_amval.date_f, forosh_amval.sh_amval, forosh_amval.mab, forosh_amval.sh_soratjalase, forosh_amval.sharh, g_anbar.code_k, g_anbar.code_g_k, g_anbar.code_m_k,      g_anbar.name2, forosh_amval.code_f, g_anbar.vahad, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.salmali, '0' AS code_k_m,'0' AS  code_m_m,'0' AS  code_k_t,'0' AS  code_m_t,forosh_amval.Noe  FROM            forosh_amval INNER JOIN     g_anbar ON forosh_amval.sh_amval = g_anbar.sh_amval AND g_anbar.noe = 'b' UNION SELECT        forosh_amval_1.date_f, forosh_amval_1.sh_amval, forosh_amval_1.mab, forosh_amval_1.sh_soratjalase, forosh_amval_1.sharh, mojode_aval_dore_amval.code_k,    mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, forosh_amval_1.code_f, mojode_aval_dore_amval.vahad,    mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.salmali, '0' AS code_k_m, '0' AS code_m_m, '0' AS code_k_t, '0' AS code_m_t,forosh_amval_1.Noe FROM            forosh_amval AS forosh_amval_1 INNER JOIN      mojode_aval_dore_amval ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval UNION SELECT        forosh_amval_2.date_f, forosh_amval_2.sh_amval, forosh_amval_2.mab, forosh_amval_2.sh_soratjalase, forosh_amval_2.sharh, mojode_aval_dore_amval_vahedha_show.code_k,   mojode_aval_dore_amval_vahedha_show.code_k_g, mojode_aval_dore_amval_vahedha_show.code_k_k, mojode_aval_dore_amval_vahedha_show.name_k, forosh_amval_2.code_f,     mojode_aval_dore_amval_vahedha_show.vahad, mojode_aval_dore_amval_vahedha_show.code_a, mojode_aval_dore_amval_vahedha_show.name_a,      mojode_aval_dore_amval_vahedha_show.salmali, mojode_aval_dore_amval_vahedha_show.code_k_m, mojode_aval_dore_amval_vahedha_show.code_m_m,   mojode_aval_dore_amval_vahedha_show.code_k_t, mojode_aval_dore_amval_vahedha_show.code_m_t,forosh_amval_2.Noe FROM            forosh_amval AS forosh_amval_2 INNER JOIN    mojode_aval_dore_amval_vahedha_show ON forosh_amval_2.sh_amval = mojode_aval_dore_amval_vahedha_show.sh_amval
-GO
-
-CREATE VIEW [dbo].[g_anbar] AS SELECT        dbo.g_anbar1.salmali, dbo.g_anbar1.code_a, dbo.anbar.name, dbo.g_anbar1.code_g, dbo.g_anbar1.date, dbo.g_anbar2.r, dbo.g_anbar2.code_k, dbo.g_anbar2.code_g_k, dbo.g_anbar2.code_m_k,  dbo.kala.name2, dbo.g_anbar2.tadad, dbo.g_anbar2.mab_v, dbo.g_anbar1.sabt, dbo.kala.vahad, dbo.g_anbar1.falag, dbo.g_anbar2.mab_v * dbo.g_anbar2.tadad AS mab_k, dbo.g_anbar1.sum_k,   dbo.g_anbar1.sharh, dbo.g_anbar2.sh_darkhast, dbo.g_anbar2.sh_amval, dbo.g_anbar2.havale_moshatgim, dbo.g_anbar1.noe,  (SELECT        TOP (1) code_h     FROM            dbo.havale_a2   WHERE        (salmali = dbo.g_anbar2.salmali) AND (code_a = dbo.g_anbar2.code_a) AND (sh_gabz = dbo.g_anbar2.code_g) AND (code_k_k = dbo.g_anbar2.code_g_k) AND      (code_m_k = dbo.g_anbar2.code_m_k)) AS code_h FROM            dbo.anbar RIGHT OUTER JOIN  dbo.g_anbar1 LEFT OUTER JOIN  dbo.g_anbar2 ON dbo.g_anbar1.noe = dbo.g_anbar2.noe AND dbo.g_anbar1.salmali = dbo.g_anbar2.salmali AND dbo.g_anbar1.code_a = dbo.g_anbar2.code_a AND   dbo.g_anbar1.code_g = dbo.g_anbar2.code_g LEFT OUTER JOIN   dbo.kala ON dbo.g_anbar2.code_g_k = dbo.kala.code1 AND dbo.g_anbar2.code_m_k = dbo.kala.code2 AND dbo.g_anbar2.salmali = dbo.kala.salmali ON dbo.anbar.code = dbo.g_anbar2.code_a AND     dbo.anbar.salmali = dbo.g_anbar2.salmali WHERE        (dbo.anbar.name IS NOT NULL)
-GO
+-- Views the code reads but never creates or writes, written from their callers where the
+-- code does not: a view over the table it shows (b) with the further columns the callers read.
 
 CREATE VIEW [dbo].[g_anbar_m] AS SELECT     g_anbar_m1.salmali, g_anbar_m1.code_a, anbar.name, g_anbar_m1.code_g, g_anbar_m1.date, g_anbar_m2.r,   g_anbar_m2.code_k, g_anbar_m2.code_g_k, g_anbar_m2.code_m_k, kala.name2, g_anbar_m2.tadad, g_anbar_m1.sabt,   kala.vahad, g_anbar_m1.falag, 0 AS takhphiph_r, 0 AS takhphiph_k, g_anbar_m1.code_kf, g_anbar_m1.code_mf,   hasab_moein.name2 AS name_f, hasab_moein.code_h, g_anbar_m1.sharh FROM         hasab_moein RIGHT OUTER JOIN  g_anbar_m1 ON hasab_moein.salmali = g_anbar_m1.salmali AND hasab_moein.code1 = g_anbar_m1.code_kf AND   hasab_moein.code2 = g_anbar_m1.code_mf LEFT OUTER JOIN   kala RIGHT OUTER JOIN    g_anbar_m2 ON kala.code1 = g_anbar_m2.code_g_k AND kala.code2 = g_anbar_m2.code_m_k AND   kala.salmali = g_anbar_m2.salmali LEFT OUTER JOIN   anbar ON g_anbar_m2.code_a = anbar.code AND g_anbar_m2.salmali = anbar.salmali ON  g_anbar_m1.salmali = g_anbar_m2.salmali AND g_anbar_m1.code_a = g_anbar_m2.code_a AND    g_anbar_m1.code_g = g_anbar_m2.code_g GROUP BY g_anbar_m1.salmali, g_anbar_m1.code_a, anbar.name, g_anbar_m1.code_g, g_anbar_m1.date, g_anbar_m2.r,      g_anbar_m2.code_k, g_anbar_m2.code_g_k, g_anbar_m2.code_m_k, kala.name2, g_anbar_m2.tadad, g_anbar_m1.sabt,    kala.vahad, g_anbar_m1.falag, g_anbar_m1.code_kf, g_anbar_m1.code_mf, hasab_moein.name2, hasab_moein.code_h,     g_anbar_m1.sharh
-GO
-
-CREATE VIEW [dbo].[havale_a] AS SELECT DISTINCT  dbo.havale_a1.salmali, dbo.havale_a1.code_h, dbo.havale_a1.code_a, dbo.havale_a1.date, dbo.havale_a1.sharh, dbo.havale_a1.falag, dbo.havale_a2.tadad, dbo.havale_a2.mab_v,  dbo.kala.name2 AS name_k, dbo.kala.vahad, dbo.havale_a2.tadad * dbo.havale_a2.mab_v AS mab_k, dbo.havale_a1.sabt, dbo.havale_a2.r, dbo.havale_a1.sum_k, dbo.havale_a1.sh_gabz,    dbo.havale_a2.sh_amval, dbo.havale_a2.code_k_m, dbo.havale_a2.code_m_m, dbo.havale_a2.code_k_t, dbo.hasab_moein.code_h AS code_h_m, dbo.hasab_moein.name2 AS name_m,   dbo.havale_a2.code_m_t, hasab_moein_1.code_h AS code_h_t, hasab_moein_1.name2 AS name_t, dbo.havale_a2.code_k_k, dbo.havale_a2.code_m_k, dbo.havale_a2.code_h_k, dbo.havale_a1.noe,     dbo.havale_a2.sh_gabz AS sh_gabz_r,     dbo.havale_a2.code_gKh,     dbo.havale_a2.rKh,     dbo.havale_a2.salmaliKh , dbo.anbar.name AS name_a, havale_a1.code_dy  FROM            dbo.hasab_moein RIGHT OUTER JOIN dbo.havale_a2 ON dbo.hasab_moein.salmali = dbo.havale_a2.salmali AND dbo.hasab_moein.code1 = dbo.havale_a2.code_k_m AND dbo.hasab_moein.code2 = dbo.havale_a2.code_m_m LEFT OUTER JOIN  dbo.hasab_moein AS hasab_moein_1 ON dbo.havale_a2.salmali = hasab_moein_1.salmali AND dbo.havale_a2.code_k_t = hasab_moein_1.code1 AND    dbo.havale_a2.code_m_t = hasab_moein_1.code2 RIGHT OUTER JOIN   dbo.havale_a1 LEFT OUTER JOIN  dbo.anbar ON dbo.havale_a1.salmali = dbo.anbar.salmali AND dbo.havale_a1.code_a = dbo.anbar.code ON dbo.havale_a2.noe = dbo.havale_a1.noe AND dbo.havale_a2.salmali = dbo.havale_a1.salmali AND     dbo.havale_a2.code_h = dbo.havale_a1.code_h AND dbo.havale_a2.code_a = dbo.havale_a1.code_a LEFT OUTER JOIN  dbo.kala ON dbo.havale_a2.salmali = dbo.kala.salmali AND dbo.havale_a2.code_k_k = dbo.kala.code1 AND dbo.havale_a2.code_m_k = dbo.kala.code2  WHERE        (dbo.havale_a2.r IS NOT NULL)
 GO
 
 CREATE VIEW [dbo].[havale_a_m] AS SELECT     havale_a_m1.salmali, havale_a_m1.code_h, havale_a_m1.code_a, havale_a_m1.code_k_m, havale_a_m1.code_m_m,     havale_a_m1.code_h_m, havale_a_m1.date, havale_a_m1.sharh, havale_a_m1.falag, havale_a_m2.code_k_k,      havale_a_m2.code_m_k, havale_a_m2.code_h_k, havale_a_m2.tadad, kala.name2 AS name_k,    hasab_moein.name2 AS name_m, kala.vahad, havale_a_m1.sabt, havale_a_m2.r FROM         kala RIGHT OUTER JOIN     havale_a_m2 ON kala.salmali = havale_a_m2.salmali AND kala.code1 = havale_a_m2.code_k_k AND     kala.code2 = havale_a_m2.code_m_k RIGHT OUTER JOIN    havale_a_m1 LEFT OUTER JOIN     hasab_moein ON havale_a_m1.salmali = hasab_moein.salmali AND havale_a_m1.code_k_m = hasab_moein.code1 AND    havale_a_m1.code_m_m = hasab_moein.code2 ON havale_a_m2.salmali = havale_a_m1.salmali AND   havale_a_m2.code_h = havale_a_m1.code_h AND havale_a_m2.code_a = havale_a_m1.code_a
 GO
 
-CREATE VIEW [dbo].[kala1] AS SELECT        kala_1.code1, kala_1.code2, kala_1.name2, kala_1.vahad, kala_1.nogta_s, kala_1.gimat1, kala_1.gimat2, kala_1.gimat3, kala_1.gimat4, kala_1.m_f, kala_1.salmali,groh_kala.name, kala_1.code_k,groh_kala.amval,   groh_kala.khadamat FROM           kala AS kala_1 INNER JOIN       groh_kala ON kala_1.code1 =groh_kala.code AND kala_1.salmali =groh_kala.salmali
+-- The code ALTERs this view at start once it has added khadamat; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[kala1] AS SELECT        kala_1.code1, kala_1.code2, kala_1.name2, kala_1.vahad, kala_1.nogta_s, kala_1.gimat1, kala_1.gimat2, kala_1.gimat3, kala_1.gimat4, kala_1.m_f, kala_1.salmali,groh_kala.name, kala_1.code_k,groh_kala.amval,   NULL AS [khadamat] FROM           kala AS kala_1 INNER JOIN       groh_kala ON kala_1.code1 =groh_kala.code AND kala_1.salmali =groh_kala.salmali
 GO
 
-CREATE VIEW [dbo].[kardaks_kala] AS SELECT        factor_kharid1.salmali, factor_kharid1.code_f, factor_kharid1.date, factor_kharid1.nagde, factor_kharid1.code_k, factor_kharid1.code_m, factor_kharid1.sharh,     factor_kharid1.darsad, factor_kharid1.tachphiph, factor_kharid1.sh_sanad, factor_kharid2.r, factor_kharid2.code_k AS Expr1, factor_kharid2.code_a, factor_kharid2.name_a,  factor_kharid2.tadad, factor_kharid2.mablag_vahad - factor_kharid1.tachphiph / factor_kharid1.sum_kol * factor_kharid2.mablag_vahad AS mablag_vahad,   factor_kharid2.mablag_kol - factor_kharid1.tachphiph / factor_kharid1.sum_kol * factor_kharid2.mablag_kol AS mablag_kol, factor_kharid2.name_k, factor_kharid2.vahad_k,      factor_kharid2.code_k_g, factor_kharid2.code_k_k, 3 AS Expr2, '' AS Expr3, '0' AS Expr4 FROM            factor_kharid1 INNER JOIN     factor_kharid2 ON factor_kharid1.salmali = factor_kharid2.salmali AND factor_kharid1.code_f = factor_kharid2.code_f UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS c, ' ' AS d, 0 AS e, 0 AS f, r, code_k, code_a, name_a, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 1 AS Expr2, '' AS Expr3,     '0' AS Expr4 FROM            mojode_aval_dore UNION SELECT        factor_b_forosh1.salmali, factor_b_forosh1.code_f_b_f, factor_b_forosh1.date, factor_b_forosh1.nagde, factor_b_forosh1.code_k, factor_b_forosh1.code_m, factor_b_forosh1.sharh,    factor_b_forosh1.darsad, factor_b_forosh1.tachphiph, factor_b_forosh1.sh_sanad, factor_b_forosh2.r, factor_b_forosh2.code_K AS Expr1, factor_b_forosh2.code_a,   factor_b_forosh2.name_a, factor_b_forosh2.tadad, factor_b_forosh2.bahay_tamam_shode, factor_b_forosh2.mablag_k, factor_b_forosh2.name_k, factor_b_forosh2.vahad,    factor_b_forosh2.code_k_g, factor_b_forosh2.code_k_k, 5 AS Expr2, factor_b_forosh2.code_f, '0' AS Expr3 FROM            factor_b_forosh1 INNER JOIN      factor_b_forosh2 ON factor_b_forosh1.code_f_b_f = factor_b_forosh2.code_f_b_f AND factor_b_forosh1.salmali = factor_b_forosh2.salmali UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS j, ' ' AS c, 0 AS d, 0 AS e, r, code_k, code_a2, name_a2, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 4 AS Expr4, '' AS Expr2,     '0' AS Expr3 FROM            entegal_anbar UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS j, ' ' AS c, 0 AS d, 0 AS e, r, code_k, code_a1, name_a1, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 8 AS Expr4, '' AS Expr2, '0' AS Expr3 FROM            entegal_anbar AS entegal_anbar_1 UNION SELECT        factor_forosh1.salmali, factor_forosh1.code_f_f, factor_forosh1.date, factor_forosh1.nagde, factor_forosh1.code1, factor_forosh1.code2, factor_forosh1.sharh,   factor_forosh1.darsad, factor_forosh1.tachphiph, factor_forosh1.sanad, factor_forosh2.r, factor_forosh2.code_k, factor_forosh2.code_a, factor_forosh2.name_a,    factor_forosh2.tadad, factor_forosh2.mablag_v, factor_forosh2.mablag_k, factor_forosh2.name_k, factor_forosh2.vahad, factor_forosh2.code_k_g, factor_forosh2.code_k_k,  6 AS Expr1, '' AS Expr2, factor_forosh2.bahay_tamshode FROM            factor_forosh1 INNER JOIN  factor_forosh2 ON factor_forosh1.salmali = factor_forosh2.salmali AND factor_forosh1.code_f_f = factor_forosh2.code_f_f UNION SELECT        factor_b_kharid1.salmali, factor_b_kharid1.code_f_b, factor_b_kharid1.date, factor_b_kharid1.nagde, factor_b_kharid1.code_k, factor_b_kharid1.code_m, factor_b_kharid1.sharh,     factor_b_kharid1.darsad, factor_b_kharid1.tachphiph, factor_b_kharid1.sh_sanad, factor_b_kharid2.r, factor_b_kharid2.code_k AS Expr1, factor_b_kharid2.code_a,    factor_b_kharid2.name_a, factor_b_kharid2.tadad, factor_b_kharid2.mablag_v, factor_b_kharid2.mablag_k, factor_b_kharid2.name_k, factor_b_kharid2.vahad,   factor_b_kharid2.code_k_g, factor_b_kharid2.code_k_k, 7 AS Expr2, '' AS Expr3, '0' AS Expr4 FROM            factor_b_kharid1 INNER JOIN factor_b_kharid2 ON factor_b_kharid1.salmali = factor_b_kharid2.salmali AND factor_b_kharid1.code_f_b = factor_b_kharid2.code_f_b UNION SELECT        TOP (100) PERCENT havala_masraf_dakhali1.salmali, havala_masraf_dakhali1.code_h, havala_masraf_dakhali1.date, 'false' AS Expr1, havala_masraf_dakhali1.code_k,   havala_masraf_dakhali1.code_m, havala_masraf_dakhali1.sharh, 0 AS a, 0 AS b, havala_masraf_dakhali1.sanad, havala_masraf_dakhali2.r, havala_masraf_dakhali2.code_k AS Expr2,    havala_masraf_dakhali2.code_a, havala_masraf_dakhali2.name_a, havala_masraf_dakhali2.tadad, havala_masraf_dakhali2.mablag_v, havala_masraf_dakhali2.mablag_k,   havala_masraf_dakhali2.name_k, havala_masraf_dakhali2.vahad, havala_masraf_dakhali2.code_k_g, havala_masraf_dakhali2.code_k_k, 9 AS Expr3, '' AS Expr4, '0' AS Expr5 FROM            havala_masraf_dakhali1 INNER JOIN    havala_masraf_dakhali2 ON havala_masraf_dakhali1.salmali = havala_masraf_dakhali2.salmali AND havala_masraf_dakhali1.code_h = havala_masraf_dakhali2.code_h UNION SELECT        salmali, code_g, date, 'false' AS Expr1, 0 AS Expr2, 0 AS Expr3, '' AS Expr4, 0 AS Expr6, 0 AS Expr11, 0 AS Expr9, r, code_k, code_a, name, tadad, mab_v AS Expr10, mab_k AS Expr12, name2, vahad,   code_g_k, code_m_k, 2 AS Expr5, '' AS Expr7, '0' AS Expr8 FROM            g_anbar WHERE        (noe = 'a') UNION SELECT        salmali, code_h, date, 'false' AS Expr1, code_k_m, code_m_m, sharh, 0 AS Expr2, 0 AS Expr3, 0 AS Expr4, r, code_h_k, code_a, name_a AS Expr5, tadad, mab_v, mab_k, name_k, vahad, code_k_k, code_m_k,  10 AS Expr6, '' AS Expr7, '0' AS Expr8 FROM            havale_a WHERE        (noe = 'a') UNION SELECT        salmali, code_g, date, 'false' AS Expr1, 0 AS Expr2, 0 AS Expr3, '' AS Expr4, 0 AS Expr6, 0 AS Expr11, 0 AS Expr12, r, code_k, code_a, name, tadad, 0 AS Expr10, 0 AS Expr9, name2, vahad, code_g_k,   code_m_k, 15 AS Expr5, '' AS Expr7, '0' AS Expr8 FROM            g_anbar_m UNION SELECT        salmali, code_h, date, 'false' AS Expr1, code_k_m, code_m_m, sharh, 0 AS Expr2, 0 AS Expr3, 0 AS Expr4, r, code_h_k, code_a, '' AS Expr5, tadad, 0 AS Expr9, 0 AS Expr10, name_k, vahad, code_k_k,   code_m_k, 16 AS Expr6, '' AS Expr7, '0' AS Expr8 FROM            havale_a_m UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS c, ' ' AS d, 0 AS e, 0 AS f, r, code_k, code_a, name_a, tadad, 0 AS Expr10, 0 AS Expr5, name_k, vahad, code_k_g, code_k_k, 17 AS Expr2, '' AS Expr3,    '0' AS Expr4 FROM            mojode_aval_dore_m
+-- ---------------------------------------------------------------------------------------------
+-- Views mivirel reads but never creates, written from its callers (accounting leftovers kept in
+-- this database: vouchers, receipts, payments, cheques; and the asset register).
+-- ---------------------------------------------------------------------------------------------
+
+-- Voucher lines with their header (Form_moro_asnad_a and the voucher search): code/name are the
+-- line's account, code2/name2 its subsidiary account.
+CREATE VIEW [dbo].[yaft_sanad_kol] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s1.noe, s1.Sabt AS sabt, s1.sabt_gati, s2.r,
+       s2.code_h AS code_hasab, s2.code_h AS code, s2.name_h_m AS name, s2.code_h_m AS code2, s2.name_h_m AS name2,
+       s2.sharh_articl AS sharh_artical, s2.mab_bad AS mablag_bad, s2.mab_bas AS mablag_bas, s2.sh_atf, s2.noe_atf
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
 GO
 
-CREATE VIEW [dbo].[mojode_aval_dore_amval_vahedha_show] AS SELECT        mojode_aval_dore_amval_vahedha.salmali, mojode_aval_dore_amval_vahedha.code, mojode_aval_dore_amval_vahedha.date,        mojode_aval_dore_amval_vahedha.code_a, mojode_aval_dore_amval_vahedha.r, mojode_aval_dore_amval_vahedha.code_k,      mojode_aval_dore_amval_vahedha.name_k, mojode_aval_dore_amval_vahedha.vahad, mojode_aval_dore_amval_vahedha.tadad,      mojode_aval_dore_amval_vahedha.mablag_v, mojode_aval_dore_amval_vahedha.mablag_k, mojode_aval_dore_amval_vahedha.name_a,     mojode_aval_dore_amval_vahedha.sabt, mojode_aval_dore_amval_vahedha.falag, mojode_aval_dore_amval_vahedha.code_k_g,       mojode_aval_dore_amval_vahedha.code_k_k, mojode_aval_dore_amval_vahedha.sh_amval, mojode_aval_dore_amval_vahedha.code_k_m,      mojode_aval_dore_amval_vahedha.code_m_m, hasab_moein.name2 AS name_m, hasab_moein.code_h AS code_h_m,    mojode_aval_dore_amval_vahedha.code_k_t, mojode_aval_dore_amval_vahedha.code_m_t, hasab_moein_1.name2 AS name_t,    hasab_moein_1.code_h AS code_h_t, mojode_aval_dore_amval_vahedha.code_dy  FROM            mojode_aval_dore_amval_vahedha LEFT OUTER JOIN   hasab_moein AS hasab_moein_1 ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein_1.salmali AND    mojode_aval_dore_amval_vahedha.code_k_t = hasab_moein_1.code1 AND   mojode_aval_dore_amval_vahedha.code_m_t = hasab_moein_1.code2 LEFT OUTER JOIN  hasab_moein ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein.salmali AND       mojode_aval_dore_amval_vahedha.code_k_m = hasab_moein.code1 AND     mojode_aval_dore_amval_vahedha.code_m_m = hasab_moein.code2
+-- Journal: one row per voucher with its debit and credit totals (Expr1, Expr2) and balance (Expr3).
+CREATE VIEW [dbo].[daftarrozname] AS
+SELECT s1.salmali, s1.code_s, s1.code_s AS code, s1.date_s AS [date], s1.sharh, s1.Sabt AS sabt, s1.sabt_gati,
+       (SELECT SUM(s2.mab_bad) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr1,
+       (SELECT SUM(s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr2,
+       (SELECT SUM(s2.mab_bad - s2.mab_bas) FROM dbo.sanad2 AS s2 WHERE s2.salmali = s1.salmali AND s2.code_s = s1.code_s) AS Expr3
+FROM dbo.sanad1 AS s1
+GO
+
+-- Journal per account (debit Expr1, credit Expr2).
+CREATE VIEW [dbo].[rozname_moin] AS
+SELECT s1.salmali, s1.code_s, s1.date_s AS [date], s1.sharh, s2.code_h AS code_hasab, SUM(s2.mab_bad) AS Expr1, SUM(s2.mab_bas) AS Expr2
+FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s
+GROUP BY s1.salmali, s1.code_s, s1.date_s, s1.sharh, s2.code_h
+GO
+
+-- Debit total per voucher.
+CREATE VIEW [dbo].[sanad_1] AS
+SELECT salmali, code_s, SUM(mab_bad) AS mablag_bad FROM dbo.sanad2 GROUP BY salmali, code_s
+GO
+
+-- Received cheques (chek_kol_m) and issued cheques with their state (chek_kol_sh).
+CREATE VIEW [dbo].[chek_kol_m] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag FROM dbo.moror_dasta_chek
+GO
+
+CREATE VIEW [dbo].[chek_kol_sh] AS
+SELECT salmali, sh_chek, date_ch AS date_chek, mablag, vazeat AS vazeyat FROM dbo.moror_dasta_chek
+GO
+
+-- Numbers of receipts, payments and vouchers of each fiscal year (used to find the last dates).
+CREATE VIEW [dbo].[moror_daryaft] AS SELECT salmali, code_d FROM dbo.daryaft1
+GO
+
+CREATE VIEW [dbo].[moro_pardakht] AS SELECT salmali, code_p FROM dbo.pardakht1
+GO
+
+CREATE VIEW [dbo].[chek_date_daryaft] AS SELECT salmali, MAX(code_d) AS code_d FROM dbo.daryaft1 GROUP BY salmali
+GO
+
+CREATE VIEW [dbo].[chek_date_pardakht] AS SELECT salmali, MAX(code_p) AS code_p FROM dbo.pardakht1 GROUP BY salmali
+GO
+
+CREATE VIEW [dbo].[chek_date_sanad] AS SELECT salmali, MAX(code_s) AS code_s FROM dbo.sanad1 GROUP BY salmali
+GO
+
+CREATE VIEW [dbo].[entagal_amval_show] AS SELECT        entagal_amval1.salmali, entagal_amval1.Id, entagal_amval1.Date, entagal_amval1.CodeKMabda, entagal_amval1.CodeMMabda,      hasab_moein_2.code_h AS code_h_Mabda, hasab_moein_2.name2 AS name_h_Mabda, entagal_amval1.CodeKMagsad,      entagal_amval1.CodeMMagsad, hasab_moein_1.code_h AS code_h_Magsad, hasab_moein_1.name2 AS name_h_Magdad, entagal_amval1.falag,     entagal_amval1.sabt, entagal_amval2.r, entagal_amval2.CodeKTahvilgirande, entagal_amval2.CodeMTahvilgirande,      hasab_moein.code_h AS code_h_Tahvilgirande, hasab_moein.name2 AS name_h_Tahvilgirande, entagal_amval2.IdAmval,     Kala_entagal_amval_show.code_h_k, Kala_entagal_amval_show.name_k, Kala_entagal_amval_show.code_k_k,      Kala_entagal_amval_show.code_m_k, Kala_entagal_amval_show.mab_v, Kala_entagal_amval_show.vahad,   CASE WHEN Kala_entagal_amval_show.mab_v > 0 THEN 1 ELSE 0 END AS tadad, Kala_entagal_amval_show.mab_v AS mablag_k,   entagal_amval1.sharh FROM            Kala_entagal_amval_show RIGHT OUTER JOIN     entagal_amval2 ON Kala_entagal_amval_show.sh_amval = entagal_amval2.IdAmval LEFT OUTER JOIN     hasab_moein ON entagal_amval2.salmali = hasab_moein.salmali AND entagal_amval2.CodeKTahvilgirande = hasab_moein.code1 AND     entagal_amval2.CodeMTahvilgirande = hasab_moein.code2 RIGHT OUTER JOIN     entagal_amval1 LEFT OUTER JOIN    hasab_moein AS hasab_moein_2 ON entagal_amval1.salmali = hasab_moein_2.salmali AND      entagal_amval1.CodeKMabda = hasab_moein_2.code1 AND entagal_amval1.CodeMMabda = hasab_moein_2.code2 LEFT OUTER JOIN    hasab_moein AS hasab_moein_1 ON entagal_amval1.salmali = hasab_moein_1.salmali AND    entagal_amval1.CodeKMagsad = hasab_moein_1.code1 AND entagal_amval1.CodeMMagsad = hasab_moein_1.code2 ON    entagal_amval2.Id = entagal_amval1.Id AND entagal_amval2.salmali = entagal_amval1.salmali
+GO
+
+CREATE VIEW [dbo].[g_anbar] AS SELECT        dbo.g_anbar1.salmali, dbo.g_anbar1.code_a, dbo.anbar.name, dbo.g_anbar1.code_g, dbo.g_anbar1.date, dbo.g_anbar2.r, dbo.g_anbar2.code_k, dbo.g_anbar2.code_g_k, dbo.g_anbar2.code_m_k,  dbo.kala.name2, dbo.g_anbar2.tadad, dbo.g_anbar2.mab_v, dbo.g_anbar1.sabt, dbo.kala.vahad, dbo.g_anbar1.falag, dbo.g_anbar2.mab_v * dbo.g_anbar2.tadad AS mab_k, dbo.g_anbar1.sum_k,   dbo.g_anbar1.sharh, dbo.g_anbar2.sh_darkhast, dbo.g_anbar2.sh_amval, dbo.g_anbar2.havale_moshatgim, dbo.g_anbar1.noe,  (SELECT        TOP (1) code_h     FROM            dbo.havale_a2   WHERE        (salmali = dbo.g_anbar2.salmali) AND (code_a = dbo.g_anbar2.code_a) AND (sh_gabz = dbo.g_anbar2.code_g) AND (code_k_k = dbo.g_anbar2.code_g_k) AND      (code_m_k = dbo.g_anbar2.code_m_k)) AS code_h FROM            dbo.anbar RIGHT OUTER JOIN  dbo.g_anbar1 LEFT OUTER JOIN  dbo.g_anbar2 ON dbo.g_anbar1.noe = dbo.g_anbar2.noe AND dbo.g_anbar1.salmali = dbo.g_anbar2.salmali AND dbo.g_anbar1.code_a = dbo.g_anbar2.code_a AND   dbo.g_anbar1.code_g = dbo.g_anbar2.code_g LEFT OUTER JOIN   dbo.kala ON dbo.g_anbar2.code_g_k = dbo.kala.code1 AND dbo.g_anbar2.code_m_k = dbo.kala.code2 AND dbo.g_anbar2.salmali = dbo.kala.salmali ON dbo.anbar.code = dbo.g_anbar2.code_a AND     dbo.anbar.salmali = dbo.g_anbar2.salmali WHERE        (dbo.anbar.name IS NOT NULL)
 GO
 
 CREATE VIEW [dbo].[sh_amval] AS SELECT        code_a, code_g, code_k, code_g_k, code_m_k, name2, sh_amval, 'g' AS noe, vahad, mab_v, date,salmali FROM            dbo.g_anbar WHERE        (noe = 'b') UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval
 GO
 
 CREATE VIEW [dbo].[sh_amval_vahedha] AS SELECT        code_a, code_g, code_k, code_g_k, code_m_k, name2, sh_amval, 'g' AS noe, vahad, mab_v, date,salmali FROM            dbo.g_anbar WHERE        (noe = 'b') UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval UNION SELECT        code_a, code, code_k, code_k_g, code_k_k, name_k, sh_amval, 'm' AS Expr1, vahad, mablag_v, date,salmali FROM            dbo.mojode_aval_dore_amval_vahedha
+GO
+
+-- The code ALTERs this view at start once it has added code_dy, code_gKh, rKh, salmaliKh; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[havale_a] AS SELECT DISTINCT  dbo.havale_a1.salmali, dbo.havale_a1.code_h, dbo.havale_a1.code_a, dbo.havale_a1.date, dbo.havale_a1.sharh, dbo.havale_a1.falag, dbo.havale_a2.tadad, dbo.havale_a2.mab_v,  dbo.kala.name2 AS name_k, dbo.kala.vahad, dbo.havale_a2.tadad * dbo.havale_a2.mab_v AS mab_k, dbo.havale_a1.sabt, dbo.havale_a2.r, dbo.havale_a1.sum_k, dbo.havale_a1.sh_gabz,    dbo.havale_a2.sh_amval, dbo.havale_a2.code_k_m, dbo.havale_a2.code_m_m, dbo.havale_a2.code_k_t, dbo.hasab_moein.code_h AS code_h_m, dbo.hasab_moein.name2 AS name_m,   dbo.havale_a2.code_m_t, hasab_moein_1.code_h AS code_h_t, hasab_moein_1.name2 AS name_t, dbo.havale_a2.code_k_k, dbo.havale_a2.code_m_k, dbo.havale_a2.code_h_k, dbo.havale_a1.noe,     dbo.havale_a2.sh_gabz AS sh_gabz_r,     NULL AS [code_gKh],     NULL AS [rKh],     NULL AS [salmaliKh] , dbo.anbar.name AS name_a, NULL AS [code_dy]  FROM            dbo.hasab_moein RIGHT OUTER JOIN dbo.havale_a2 ON dbo.hasab_moein.salmali = dbo.havale_a2.salmali AND dbo.hasab_moein.code1 = dbo.havale_a2.code_k_m AND dbo.hasab_moein.code2 = dbo.havale_a2.code_m_m LEFT OUTER JOIN  dbo.hasab_moein AS hasab_moein_1 ON dbo.havale_a2.salmali = hasab_moein_1.salmali AND dbo.havale_a2.code_k_t = hasab_moein_1.code1 AND    dbo.havale_a2.code_m_t = hasab_moein_1.code2 RIGHT OUTER JOIN   dbo.havale_a1 LEFT OUTER JOIN  dbo.anbar ON dbo.havale_a1.salmali = dbo.anbar.salmali AND dbo.havale_a1.code_a = dbo.anbar.code ON dbo.havale_a2.noe = dbo.havale_a1.noe AND dbo.havale_a2.salmali = dbo.havale_a1.salmali AND     dbo.havale_a2.code_h = dbo.havale_a1.code_h AND dbo.havale_a2.code_a = dbo.havale_a1.code_a LEFT OUTER JOIN  dbo.kala ON dbo.havale_a2.salmali = dbo.kala.salmali AND dbo.havale_a2.code_k_k = dbo.kala.code1 AND dbo.havale_a2.code_m_k = dbo.kala.code2  WHERE        (dbo.havale_a2.r IS NOT NULL)
+GO
+
+CREATE VIEW [dbo].[kardaks_kala] AS SELECT        factor_kharid1.salmali, factor_kharid1.code_f, factor_kharid1.date, factor_kharid1.nagde, factor_kharid1.code_k, factor_kharid1.code_m, factor_kharid1.sharh,     factor_kharid1.darsad, factor_kharid1.tachphiph, factor_kharid1.sh_sanad, factor_kharid2.r, factor_kharid2.code_k AS Expr1, factor_kharid2.code_a, factor_kharid2.name_a,  factor_kharid2.tadad, factor_kharid2.mablag_vahad - factor_kharid1.tachphiph / factor_kharid1.sum_kol * factor_kharid2.mablag_vahad AS mablag_vahad,   factor_kharid2.mablag_kol - factor_kharid1.tachphiph / factor_kharid1.sum_kol * factor_kharid2.mablag_kol AS mablag_kol, factor_kharid2.name_k, factor_kharid2.vahad_k,      factor_kharid2.code_k_g, factor_kharid2.code_k_k, 3 AS Expr2, '' AS Expr3, '0' AS Expr4 FROM            factor_kharid1 INNER JOIN     factor_kharid2 ON factor_kharid1.salmali = factor_kharid2.salmali AND factor_kharid1.code_f = factor_kharid2.code_f UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS c, ' ' AS d, 0 AS e, 0 AS f, r, code_k, code_a, name_a, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 1 AS Expr2, '' AS Expr3,     '0' AS Expr4 FROM            mojode_aval_dore UNION SELECT        factor_b_forosh1.salmali, factor_b_forosh1.code_f_b_f, factor_b_forosh1.date, factor_b_forosh1.nagde, factor_b_forosh1.code_k, factor_b_forosh1.code_m, factor_b_forosh1.sharh,    factor_b_forosh1.darsad, factor_b_forosh1.tachphiph, factor_b_forosh1.sh_sanad, factor_b_forosh2.r, factor_b_forosh2.code_K AS Expr1, factor_b_forosh2.code_a,   factor_b_forosh2.name_a, factor_b_forosh2.tadad, factor_b_forosh2.bahay_tamam_shode, factor_b_forosh2.mablag_k, factor_b_forosh2.name_k, factor_b_forosh2.vahad,    factor_b_forosh2.code_k_g, factor_b_forosh2.code_k_k, 5 AS Expr2, factor_b_forosh2.code_f, '0' AS Expr3 FROM            factor_b_forosh1 INNER JOIN      factor_b_forosh2 ON factor_b_forosh1.code_f_b_f = factor_b_forosh2.code_f_b_f AND factor_b_forosh1.salmali = factor_b_forosh2.salmali UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS j, ' ' AS c, 0 AS d, 0 AS e, r, code_k, code_a2, name_a2, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 4 AS Expr4, '' AS Expr2,     '0' AS Expr3 FROM            entegal_anbar UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS j, ' ' AS c, 0 AS d, 0 AS e, r, code_k, code_a1, name_a1, tadad, mablag_v, mablag_k, name_k, vahad, code_k_g, code_k_k, 8 AS Expr4, '' AS Expr2, '0' AS Expr3 FROM            entegal_anbar AS entegal_anbar_1 UNION SELECT        factor_forosh1.salmali, factor_forosh1.code_f_f, factor_forosh1.date, factor_forosh1.nagde, factor_forosh1.code1, factor_forosh1.code2, factor_forosh1.sharh,   factor_forosh1.darsad, factor_forosh1.tachphiph, factor_forosh1.sanad, factor_forosh2.r, factor_forosh2.code_k, factor_forosh2.code_a, factor_forosh2.name_a,    factor_forosh2.tadad, factor_forosh2.mablag_v, factor_forosh2.mablag_k, factor_forosh2.name_k, factor_forosh2.vahad, factor_forosh2.code_k_g, factor_forosh2.code_k_k,  6 AS Expr1, '' AS Expr2, factor_forosh2.bahay_tamshode FROM            factor_forosh1 INNER JOIN  factor_forosh2 ON factor_forosh1.salmali = factor_forosh2.salmali AND factor_forosh1.code_f_f = factor_forosh2.code_f_f UNION SELECT        factor_b_kharid1.salmali, factor_b_kharid1.code_f_b, factor_b_kharid1.date, factor_b_kharid1.nagde, factor_b_kharid1.code_k, factor_b_kharid1.code_m, factor_b_kharid1.sharh,     factor_b_kharid1.darsad, factor_b_kharid1.tachphiph, factor_b_kharid1.sh_sanad, factor_b_kharid2.r, factor_b_kharid2.code_k AS Expr1, factor_b_kharid2.code_a,    factor_b_kharid2.name_a, factor_b_kharid2.tadad, factor_b_kharid2.mablag_v, factor_b_kharid2.mablag_k, factor_b_kharid2.name_k, factor_b_kharid2.vahad,   factor_b_kharid2.code_k_g, factor_b_kharid2.code_k_k, 7 AS Expr2, '' AS Expr3, '0' AS Expr4 FROM            factor_b_kharid1 INNER JOIN factor_b_kharid2 ON factor_b_kharid1.salmali = factor_b_kharid2.salmali AND factor_b_kharid1.code_f_b = factor_b_kharid2.code_f_b UNION SELECT        TOP (100) PERCENT havala_masraf_dakhali1.salmali, havala_masraf_dakhali1.code_h, havala_masraf_dakhali1.date, 'false' AS Expr1, havala_masraf_dakhali1.code_k,   havala_masraf_dakhali1.code_m, havala_masraf_dakhali1.sharh, 0 AS a, 0 AS b, havala_masraf_dakhali1.sanad, havala_masraf_dakhali2.r, havala_masraf_dakhali2.code_k AS Expr2,    havala_masraf_dakhali2.code_a, havala_masraf_dakhali2.name_a, havala_masraf_dakhali2.tadad, havala_masraf_dakhali2.mablag_v, havala_masraf_dakhali2.mablag_k,   havala_masraf_dakhali2.name_k, havala_masraf_dakhali2.vahad, havala_masraf_dakhali2.code_k_g, havala_masraf_dakhali2.code_k_k, 9 AS Expr3, '' AS Expr4, '0' AS Expr5 FROM            havala_masraf_dakhali1 INNER JOIN    havala_masraf_dakhali2 ON havala_masraf_dakhali1.salmali = havala_masraf_dakhali2.salmali AND havala_masraf_dakhali1.code_h = havala_masraf_dakhali2.code_h UNION SELECT        salmali, code_g, date, 'false' AS Expr1, 0 AS Expr2, 0 AS Expr3, '' AS Expr4, 0 AS Expr6, 0 AS Expr11, 0 AS Expr9, r, code_k, code_a, name, tadad, mab_v AS Expr10, mab_k AS Expr12, name2, vahad,   code_g_k, code_m_k, 2 AS Expr5, '' AS Expr7, '0' AS Expr8 FROM            g_anbar WHERE        (noe = 'a') UNION SELECT        salmali, code_h, date, 'false' AS Expr1, code_k_m, code_m_m, sharh, 0 AS Expr2, 0 AS Expr3, 0 AS Expr4, r, code_h_k, code_a, name_a AS Expr5, tadad, mab_v, mab_k, name_k, vahad, code_k_k, code_m_k,  10 AS Expr6, '' AS Expr7, '0' AS Expr8 FROM            havale_a WHERE        (noe = 'a') UNION SELECT        salmali, code_g, date, 'false' AS Expr1, 0 AS Expr2, 0 AS Expr3, '' AS Expr4, 0 AS Expr6, 0 AS Expr11, 0 AS Expr12, r, code_k, code_a, name, tadad, 0 AS Expr10, 0 AS Expr9, name2, vahad, code_g_k,   code_m_k, 15 AS Expr5, '' AS Expr7, '0' AS Expr8 FROM            g_anbar_m UNION SELECT        salmali, code_h, date, 'false' AS Expr1, code_k_m, code_m_m, sharh, 0 AS Expr2, 0 AS Expr3, 0 AS Expr4, r, code_h_k, code_a, '' AS Expr5, tadad, 0 AS Expr9, 0 AS Expr10, name_k, vahad, code_k_k,   code_m_k, 16 AS Expr6, '' AS Expr7, '0' AS Expr8 FROM            havale_a_m UNION SELECT        salmali, code, date, 'false' AS Expr1, 0 AS a, 0 AS b, ' ' AS c, ' ' AS d, 0 AS e, 0 AS f, r, code_k, code_a, name_a, tadad, 0 AS Expr10, 0 AS Expr5, name_k, vahad, code_k_g, code_k_k, 17 AS Expr2, '' AS Expr3,    '0' AS Expr4 FROM            mojode_aval_dore_m
+GO
+
+-- The code ALTERs this view at start once it has added code_dy; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[mojode_aval_dore_amval_vahedha_show] AS SELECT        mojode_aval_dore_amval_vahedha.salmali, mojode_aval_dore_amval_vahedha.code, mojode_aval_dore_amval_vahedha.date,        mojode_aval_dore_amval_vahedha.code_a, mojode_aval_dore_amval_vahedha.r, mojode_aval_dore_amval_vahedha.code_k,      mojode_aval_dore_amval_vahedha.name_k, mojode_aval_dore_amval_vahedha.vahad, mojode_aval_dore_amval_vahedha.tadad,      mojode_aval_dore_amval_vahedha.mablag_v, mojode_aval_dore_amval_vahedha.mablag_k, mojode_aval_dore_amval_vahedha.name_a,     mojode_aval_dore_amval_vahedha.sabt, mojode_aval_dore_amval_vahedha.falag, mojode_aval_dore_amval_vahedha.code_k_g,       mojode_aval_dore_amval_vahedha.code_k_k, mojode_aval_dore_amval_vahedha.sh_amval, mojode_aval_dore_amval_vahedha.code_k_m,      mojode_aval_dore_amval_vahedha.code_m_m, hasab_moein.name2 AS name_m, hasab_moein.code_h AS code_h_m,    mojode_aval_dore_amval_vahedha.code_k_t, mojode_aval_dore_amval_vahedha.code_m_t, hasab_moein_1.name2 AS name_t,    hasab_moein_1.code_h AS code_h_t, NULL AS [code_dy]  FROM            mojode_aval_dore_amval_vahedha LEFT OUTER JOIN   hasab_moein AS hasab_moein_1 ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein_1.salmali AND    mojode_aval_dore_amval_vahedha.code_k_t = hasab_moein_1.code1 AND   mojode_aval_dore_amval_vahedha.code_m_t = hasab_moein_1.code2 LEFT OUTER JOIN  hasab_moein ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein.salmali AND       mojode_aval_dore_amval_vahedha.code_k_m = hasab_moein.code1 AND     mojode_aval_dore_amval_vahedha.code_m_m = hasab_moein.code2
+GO
+
+CREATE VIEW [dbo].[daftar_anbar]  AS  SELECT     g_anbar.salmali, g_anbar.code_a, g_anbar.name, g_anbar.code_g, isnull(g_anbar.date,'') AS date_g, g_anbar.code_k,       g_anbar.code_g_k, g_anbar.code_m_k, g_anbar.name2, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g,      g_anbar.sh_darkhast, havale_a.code_h, isnull(havale_a.date,'') AS date_h, havale_a.tadad AS tadad_h, havale_a.mab_v AS mab_v_h,      2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.r, g_anbar.date  FROM         g_anbar INNER JOIN      havale_a ON g_anbar.salmali = havale_a.salmali AND g_anbar.code_a = havale_a.code_a AND       g_anbar.code_g = havale_a.sh_gabz_r AND g_anbar.noe = 'a' AND havale_a.noe = 'a' AND       g_anbar.tadad = havale_a.tadad AND g_anbar.code_g_k = havale_a.code_k_k AND       g_anbar.code_m_k = havale_a.code_m_k  UNION  SELECT     g_anbar_1.salmali, g_anbar_1.code_a, g_anbar_1.name AS name_a, g_anbar_1.code_g,isnull( g_anbar_1.date,'') AS date_g, g_anbar_1.code_k,       g_anbar_1.code_g_k, g_anbar_1.code_m_k, g_anbar_1.name2 AS name_k, g_anbar_1.tadad AS tadad_g, g_anbar_1.mab_v AS mab_v_g,      g_anbar_1.sh_darkhast, havale_a_1.code_h, isnull(havale_a_1.date,'') AS date_h, havale_a_1.tadad AS tadad_h, havale_a_1.mab_v AS mab_v_h, 1 AS sath,        havale_a_1.code_m_m, havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, g_anbar_1.r, g_anbar_1.date  FROM         g_anbar AS g_anbar_1 LEFT OUTER JOIN    havale_a AS havale_a_1 ON g_anbar_1.noe = havale_a_1.noe AND g_anbar_1.salmali = havale_a_1.salmali AND       g_anbar_1.code_a = havale_a_1.code_a AND g_anbar_1.code_g = havale_a_1.sh_gabz_r  WHERE     (havale_a_1.code_h IS NULL) AND (g_anbar_1.noe = 'a')  UNION  SELECT     havale_a_2.salmali, havale_a_2.code_a, havale_a_2.name_a, g_anbar_2.code_g, isnull(g_anbar_2.date,'') AS date_g, havale_a_2.code_h_k,             havale_a_2.code_k_k, havale_a_2.code_m_k, havale_a_2.name_k, g_anbar_2.tadad AS tadad_g, g_anbar_2.mab_v AS mab_v_g,             g_anbar_2.sh_darkhast, havale_a_2.code_h, isnull(havale_a_2.date,'') AS date_h, havale_a_2.tadad AS tadad_h, havale_a_2.mab_v AS mab_v_h, 3 AS sath,             havale_a_2.code_m_m, havale_a_2.name_m, havale_a_2.code_m_t, havale_a_2.name_t, havale_a_2.r, havale_a_2.date  FROM         g_anbar AS g_anbar_2 RIGHT OUTER JOIN      havale_a AS havale_a_2 ON g_anbar_2.noe = havale_a_2.noe AND g_anbar_2.salmali = havale_a_2.salmali AND       g_anbar_2.code_a = havale_a_2.code_a AND g_anbar_2.code_g = havale_a_2.sh_gabz_r   WHERE     (g_anbar_2.code_g IS NULL) AND (havale_a_2.noe = 'a')
+GO
+
+-- The code ALTERs this view at start once it has added code_g_k, code_m_k, noe; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[forosh_amval_show] AS SELECT        forosh_amval.date_f, forosh_amval.sh_amval, forosh_amval.mab, forosh_amval.sh_soratjalase, forosh_amval.sharh, g_anbar.code_k, NULL AS [code_g_k], NULL AS [code_m_k],      g_anbar.name2, forosh_amval.code_f, g_anbar.vahad, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.salmali, '0' AS code_k_m,'0' AS  code_m_m,'0' AS  code_k_t,'0' AS  code_m_t,NULL AS [noe]  FROM            forosh_amval INNER JOIN     g_anbar ON forosh_amval.sh_amval = g_anbar.sh_amval AND NULL = 'b' UNION SELECT        forosh_amval_1.date_f, forosh_amval_1.sh_amval, forosh_amval_1.mab, forosh_amval_1.sh_soratjalase, forosh_amval_1.sharh, mojode_aval_dore_amval.code_k,    mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, forosh_amval_1.code_f, mojode_aval_dore_amval.vahad,    mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.salmali, '0' AS code_k_m, '0' AS code_m_m, '0' AS code_k_t, '0' AS code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_1 INNER JOIN      mojode_aval_dore_amval ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval UNION SELECT        forosh_amval_2.date_f, forosh_amval_2.sh_amval, forosh_amval_2.mab, forosh_amval_2.sh_soratjalase, forosh_amval_2.sharh, mojode_aval_dore_amval_vahedha_show.code_k,   mojode_aval_dore_amval_vahedha_show.code_k_g, mojode_aval_dore_amval_vahedha_show.code_k_k, mojode_aval_dore_amval_vahedha_show.name_k, forosh_amval_2.code_f,     mojode_aval_dore_amval_vahedha_show.vahad, mojode_aval_dore_amval_vahedha_show.code_a, mojode_aval_dore_amval_vahedha_show.name_a,      mojode_aval_dore_amval_vahedha_show.salmali, mojode_aval_dore_amval_vahedha_show.code_k_m, mojode_aval_dore_amval_vahedha_show.code_m_m,   mojode_aval_dore_amval_vahedha_show.code_k_t, mojode_aval_dore_amval_vahedha_show.code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_2 INNER JOIN    mojode_aval_dore_amval_vahedha_show ON forosh_amval_2.sh_amval = mojode_aval_dore_amval_vahedha_show.sh_amval
 GO
 

@@ -56,22 +56,7 @@ Partial Public Class set_data
         End Get
     End Property
 
-    ' Attachments (Form_zamayemDeh): which form's record the files belong to.
-    Public Shared FrmName As String = ""
-    Public Shared CodeRadif As String = ""
-    Public Shared HasId As Boolean
-    Public Shared OnlyShow As Boolean
-    Public Shared HasRecordInDb As Boolean
-    Public Shared sharh As String = ""
-    Private Shared formZamayem As Form_zamayemDeh
-
-    ''' <summary>The attachments window, made anew once the last one was closed and disposed.</summary>
-    Public Shared ReadOnly Property SFormZamayem As Form_zamayemDeh
-        Get
-            If formZamayem Is Nothing OrElse formZamayem.IsDisposed Then formZamayem = New Form_zamayemDeh
-            Return formZamayem
-        End Get
-    End Property
+    ' The attachment context (FrmName, CodeRadif, HasId, ...) is in set_data.Zamayem.vb.
 
     ' The city picker's choice (Frm_liste_shahrha).
     Public Shared code_keshvar As String = ""
