@@ -8,7 +8,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
     ''' column 11 is set. Any exception is swallowed, so a failed step silently skips everything
     ''' after it, including the save.
     ''' </summary>
-    Private Sub sabt2(ByVal i As Integer, ByVal j As Integer)
+    Friend Sub sabt2(ByVal i As Integer, ByVal j As Integer)
         Try
 
             'check if colomns.cells have no numeric value then set it to empty

@@ -54,7 +54,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog3
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
-    Private Sub G_Frm_M_gozaresh_Hogog1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub G_Frm_M_gozaresh_Hogog1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This must run before the codes below are restored, because the WHERE clause reads the
         ' current set_data codes. Restoring them first would delete the rows saved under the
         ' previously selected unit and leave this unit's temporary rows behind.
