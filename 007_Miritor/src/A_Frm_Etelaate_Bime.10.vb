@@ -23,19 +23,19 @@ Partial Public Class A_Frm_Etelaate_Bime
                 If MyRecord.in_Etelate_mahane(0, CInt(Val(Mid(TextBoxX27.Text, 1, 4))), CInt(Val(Mid(TextBoxX27.Text, 6, 2))), True, "") = True Then Exit Sub
                 ' Looks for another user holding this record on this form. Your own flag rows are
                 ' excluded by CodeKarbar.
-                dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextboxX_fensaroAll5.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextboxX_chekadAll5.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Else
                     If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق اصلاح شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
                     If MyRecord.in_Etelate_mahane(0, CInt(Val(Mid(TextBoxX27.Text, 1, 4))), CInt(Val(Mid(TextBoxX27.Text, 6, 2))), True, "") = True Then Exit Sub
-                    dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextboxX_fensaroAll5.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+                    dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextboxX_chekadAll5.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                     If dt.Rows.Count > 0 Then
                         Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Else
                         ' Your lock row is written only after both checks pass. Other users'
                         ' FrmFlagShow lookups then treat the record as taken.
-                        objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code_karbar & "','" & Me.Name.Trim & "','" & Val(TextboxX_fensaroAll5.Text) & "','0','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
+                        objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code_karbar & "','" & Me.Name.Trim & "','" & Val(TextboxX_chekadAll5.Text) & "','0','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
                         ' sabt is cleared and flag is set. set_sabt_khadamat_darmani shows a row
                         ' with either column true as read-only, so this record reloads locked.
                         objDbfunctions.FunQry("update p_khadamat_darmani set sabt='0',flag='1' where tarikh_ejra='" & Replace(Trim(TextBoxX27.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
@@ -53,7 +53,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' holds text, only the percentage stays open. If both are empty, both are open.
     ''' </summary>
     Private Sub set_sabt_edit_khadamat_darmani()
-        TextboxX_fensaroAll5.Enabled = False
+        TextboxX_chekadAll5.Enabled = False
         TextBoxX27.Enabled = True
         saveToolStripButton1.Enabled = True
         deleteToolStripButton1.Enabled = True
@@ -159,7 +159,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         If dt.Rows.Count > 0 Then
             ' Either column true shows the record read-only, with only Edit and New available.
             If dt.Rows(0).Item(0) = True Or dt.Rows(0).Item(1) = True Then
-                TextboxX_fensaroAll5.Enabled = True
+                TextboxX_chekadAll5.Enabled = True
                 TextBoxX27.Enabled = False
                 TextBoxX19.Enabled = False
                 ComboBox1.Enabled = False
@@ -191,7 +191,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         Else
             ' No row has this date, so this is the new-entry layout. Delete and Edit stay off
             ' because there is nothing stored to act on.
-            TextboxX_fensaroAll5.Enabled = True
+            TextboxX_chekadAll5.Enabled = True
             TextBoxX27.Enabled = True
             saveToolStripButton1.Enabled = True
             deleteToolStripButton1.Enabled = False
@@ -222,10 +222,10 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' Loads the record whose code_makhfi matches the typed code. Column indexes 0-18 follow the
     ''' SELECT list, with tarikh_ejra at 18.
     ''' </summary>
-    Private Sub TextboxX_fensaroAll5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll5.TextChanged
+    Private Sub TextboxX_fensaroAll5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll5.TextChanged
 
         Dim dt5 As New DataTable
-        dt5 = objDbfunctions.FunQry("SELECT code_shenasai,noe_edare,darsad_a1,darsad_a2,darsad_b1,darsad_b2,darsad_c1,darsad_c2,darsad_d1,darsad_d2,mablag_a1,mablag_a2,mablag_b1,mablag_b2,mablag_c1,mablag_c2,mablag_d1,mablag_d2,tarikh_ejra from p_khadamat_darmani where code_makhfi='" & Val(TextboxX_fensaroAll5.Text) & "' ", ClsFunction.DataType.DataTable)
+        dt5 = objDbfunctions.FunQry("SELECT code_shenasai,noe_edare,darsad_a1,darsad_a2,darsad_b1,darsad_b2,darsad_c1,darsad_c2,darsad_d1,darsad_d2,mablag_a1,mablag_a2,mablag_b1,mablag_b2,mablag_c1,mablag_c2,mablag_d1,mablag_d2,tarikh_ejra from p_khadamat_darmani where code_makhfi='" & Val(TextboxX_chekadAll5.Text) & "' ", ClsFunction.DataType.DataTable)
         If dt5.Rows.Count > 0 Then
             ' The date is set before set_sabt_khadamat_darmani because that method looks the
             ' record up by this box.
@@ -275,8 +275,8 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
         ' Codes below 1, including non-numeric text (Val gives 0), are wiped. Clearing raises this
         ' handler once more, and then the text no longer changes, so there is no further call.
-        If Val(TextboxX_fensaroAll5.Text) < 1 Then
-            TextboxX_fensaroAll5.Clear()
+        If Val(TextboxX_chekadAll5.Text) < 1 Then
+            TextboxX_chekadAll5.Clear()
         Else
 
         End If
@@ -287,7 +287,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub dg4_select()
         ' The code box is disabled during an edit, so selection changes are ignored then.
-        If TextboxX_fensaroAll5.Enabled = False Then Exit Sub
+        If TextboxX_chekadAll5.Enabled = False Then Exit Sub
         Try
             dt = objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra = '" & Replace(Trim(DataGridView4.CurrentRow.Cells(0).Value.ToString), "'", "''") & "' ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
@@ -296,7 +296,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             Else
                 ' Setting the code raises TextboxX_fensaroAll5_TextChanged, which does the actual
                 ' loading.
-                Me.TextboxX_fensaroAll5.Text = Trim(DataGridView4.CurrentRow.Cells(7).Value.ToString)
+                Me.TextboxX_chekadAll5.Text = Trim(DataGridView4.CurrentRow.Cells(7).Value.ToString)
                 DataGridView4.CurrentRow.Selected = True
             End If
         Catch ex As Exception

@@ -8,19 +8,19 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub Form_Etelaate_Bime_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A disabled key field marks an entry that has not been saved yet. Only the first one
         ' found is reported, and closing is cancelled until it is saved.
-        If TextboxX_fensaroAll9.Enabled = False Then
-            Pmsgbox.ShowMessage(1, "کد " & TextboxX_fensaroAll9.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+        If TextboxX_chekadAll9.Enabled = False Then
+            Pmsgbox.ShowMessage(1, "کد " & TextboxX_chekadAll9.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
             e.Cancel = True
         ElseIf TextboxX3.Enabled = False Then
-            Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextboxX_fensaroAll2.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextboxX_chekadAll2.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
             e.Cancel = True
         ElseIf TextboxX5.Enabled = False Then
             Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextBoxX7.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
             e.Cancel = True
-        ElseIf TextboxX_fensaroAll7.Enabled = False Then
+        ElseIf TextboxX_chekadAll7.Enabled = False Then
             Pmsgbox.ShowMessage(1, "تاریخ اجرای " & t1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
             e.Cancel = True
-        ElseIf TextboxX_fensaroAll5.Enabled = False Then
+        ElseIf TextboxX_chekadAll5.Enabled = False Then
             Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextBoxX27.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
             e.Cancel = True
 
@@ -178,8 +178,8 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub TabControl1_SelectedTabChanging(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangingEventArgs) Handles TabControl1.SelectedTabChanging
         If TabControl1.SelectedTab.Name = "TabItem1" Then
-            If TextboxX_fensaroAll9.Enabled = False Then
-                Pmsgbox.ShowMessage(1, "کد " & TextboxX_fensaroAll9.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+            If TextboxX_chekadAll9.Enabled = False Then
+                Pmsgbox.ShowMessage(1, "کد " & TextboxX_chekadAll9.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -188,7 +188,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
         If TabControl1.SelectedTab.Name = "TabItem2" Then
             If TextboxX3.Enabled = False Then
-                Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextboxX_fensaroAll2.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+                Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextboxX_chekadAll2.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
                 e.Cancel = True
                 Exit Sub
             ElseIf TextboxX5.Enabled = False Then
@@ -199,7 +199,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
 
         If TabControl1.SelectedTab.Name = "TabItem4" Then
-            If TextboxX_fensaroAll7.Enabled = False Then
+            If TextboxX_chekadAll7.Enabled = False Then
                 Pmsgbox.ShowMessage(1, "تاریخ اجرای " & t1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
                 e.Cancel = True
             End If
@@ -311,7 +311,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' tamin ejtemai record, not on the second toolbar's routines. F2 is gated by the first
     ''' toolbar's New button. Handled is not set here.
     ''' </summary>
-    Private Sub DataGridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyDown, DataGridView2.KeyDown, TextboxX_fensaroAll2.KeyDown, TextboxX_fensaroAll3.KeyDown, TextboxX_fensaroAll4.KeyDown
+    Private Sub DataGridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyDown, DataGridView2.KeyDown, TextboxX_chekadAll2.KeyDown, TextboxX_chekadAll3.KeyDown, TextboxX_chekadAll4.KeyDown
         If e.KeyCode = Keys.F2 Then
             If newToolStripButton1.Enabled = False Then Exit Sub
             reset()

@@ -289,8 +289,8 @@ Partial Public Class A_Frm_Etelaate_Bime
             ' text box is then not cleared.
             DataGridView1.CurrentRow.Selected = False
             ' A disabled box keeps its text after sorting.
-            If TextboxX_fensaroAll9.Enabled = False Then Exit Sub
-            TextboxX_fensaroAll9.Text = ""
+            If TextboxX_chekadAll9.Enabled = False Then Exit Sub
+            TextboxX_chekadAll9.Text = ""
         Catch ex As Exception
 
         End Try
@@ -316,8 +316,8 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub DataGridView4_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView4.Sorted
         Try
             DataGridView4.CurrentRow.Selected = False
-            If TextboxX_fensaroAll5.Enabled = False Then Exit Sub
-            TextboxX_fensaroAll5.Text = ""
+            If TextboxX_chekadAll5.Enabled = False Then Exit Sub
+            TextboxX_chekadAll5.Text = ""
         Catch ex As Exception
 
         End Try
@@ -325,15 +325,15 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub DataGridView5_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView5.Sorted
         Try
             DataGridView5.CurrentRow.Selected = False
-            If TextboxX_fensaroAll7.Enabled = False Then Exit Sub
-            TextboxX_fensaroAll7.Text = ""
+            If TextboxX_chekadAll7.Enabled = False Then Exit Sub
+            TextboxX_chekadAll7.Text = ""
         Catch ex As Exception
 
         End Try
     End Sub
 
     Private Sub Form_Etelaate_Bime_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        TextboxX_fensaroAll24.Focus()
+        TextboxX_chekadAll24.Focus()
         Try
             ' An empty grid throws here. The error is ignored so the form still opens.
             DataGridView1.CurrentRow.Selected = False
@@ -421,7 +421,7 @@ Partial Public Class A_Frm_Etelaate_Bime
 
     Private Sub TDeh_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TDeh.KeyDown
         If e.KeyCode = Keys.Enter Then
-            TextboxX_fensaroAll24.Focus()
+            TextboxX_chekadAll24.Focus()
         End If
         ' F1 opens the dialog only while the delete button is disabled. ShowDialog is modal, so
         ' reset runs after the dialog closes.

@@ -32,14 +32,14 @@ Partial Public Class A_Frm_Etelaate_Bime
         End Try
     End Sub
     ''' <summary>
-    ''' An empty TextboxX_fensaroAll9 is what makes the next save an insert, so resetting must
+    ''' An empty TextboxX_chekadAll9 is what makes the next save an insert, so resetting must
     ''' leave it empty.
     ''' </summary>
     Private Sub reset_kargah()
-        TextboxX_fensaroAll9.Text = " "
-        TextboxX_fensaroAll9.Clear()
+        TextboxX_chekadAll9.Text = " "
+        TextboxX_chekadAll9.Clear()
         dg_show_kargah()
-        TextboxX_fensaroAll24.Focus()
+        TextboxX_chekadAll24.Focus()
         Try
             DataGridView1.CurrentRow.Selected = False
         Catch ex As Exception
@@ -55,44 +55,44 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' Fields are checked in screen order. The first failure focuses its box and stops the
         ' save.
-        If Trim(TextboxX_fensaroAll24.Text) = "" Then
+        If Trim(TextboxX_chekadAll24.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا کد کارگاه را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll24.Focus()
+            TextboxX_chekadAll24.Focus()
             Exit Sub
         End If
 
         ' The number must be unique among this employer's workplaces other than the one being
         ' edited. For example, editing code 5 without changing its number passes, because row 5 is
         ' excluded. With an empty box Val gives 0, so only a row with code 0 is excluded.
-        dt = objDbfunctions.FunQry("SELECT shomare_kargah FROM p_kargah where shomare_kargah =" & "'" & Replace(Trim(TextboxX_fensaroAll24.Text), "'", "''") & "' and code_kargah <> '" & Val(TextboxX_fensaroAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT shomare_kargah FROM p_kargah where shomare_kargah =" & "'" & Replace(Trim(TextboxX_chekadAll24.Text), "'", "''") & "' and code_kargah <> '" & Val(TextboxX_chekadAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "کد کارگاه فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll24.Focus()
+            TextboxX_chekadAll24.Focus()
             Exit Sub
         End If
 
-        If Trim(TextboxX_fensaroAll1.Text) = "" Then
+        If Trim(TextboxX_chekadAll1.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا نام کارگاه را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll1.Focus()
+            TextboxX_chekadAll1.Focus()
             Exit Sub
         End If
 
 
-        If Trim(TextboxX_fensaroAll11.Text) = "" Then
+        If Trim(TextboxX_chekadAll11.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا نام کارفرما را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll11.Focus()
+            TextboxX_chekadAll11.Focus()
             Exit Sub
         End If
         ' A branch needs both the visible text and a nonzero code_sazeman.
-        If Trim(TextboxX_fensaroAll6.Text) = "" Or code_sazeman = 0 Then
+        If Trim(TextboxX_chekadAll6.Text) = "" Or code_sazeman = 0 Then
             Pmsgbox.ShowMessage(1, "لطفا شعبه را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll6.Focus()
+            TextboxX_chekadAll6.Focus()
             Exit Sub
         End If
 
-        If Trim(TextboxX_fensaroAll12.Text) = "" Then
+        If Trim(TextboxX_chekadAll12.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا آدرس را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll12.Focus()
+            TextboxX_chekadAll12.Focus()
             Exit Sub
         End If
 
@@ -100,16 +100,16 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' The uniqueness check runs again after the confirmation dialog, because the table may
         ' have changed while the dialog was open.
-        dt = objDbfunctions.FunQry("SELECT shomare_kargah FROM p_kargah where shomare_kargah =" & "'" & Replace(Trim(TextboxX_fensaroAll24.Text), "'", "''") & "' and code_kargah <> '" & Val(TextboxX_fensaroAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT shomare_kargah FROM p_kargah where shomare_kargah =" & "'" & Replace(Trim(TextboxX_chekadAll24.Text), "'", "''") & "' and code_kargah <> '" & Val(TextboxX_chekadAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "کد کارگاه فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll24.Focus()
+            TextboxX_chekadAll24.Focus()
             Exit Sub
         End If
 
         ' Val reads the leading number, so "12a" gives 12 and text with no number gives 0.
-        cod_ = Val(TextboxX_fensaroAll9.Text)
-        If Trim(TextboxX_fensaroAll9.Text) = "" Then
+        cod_ = Val(TextboxX_chekadAll9.Text)
+        If Trim(TextboxX_chekadAll9.Text) = "" Then
             cod_ = max_code_kargah()
         End If
         ' Whether this code already exists decides between insert and update.
@@ -117,7 +117,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         Dim com As New SqlCommand
         com.Connection = ClsFunction.setcon()
         If dt.Rows.Count < 1 Then
-            If Trim(TextboxX_fensaroAll9.Text) = "" Then
+            If Trim(TextboxX_chekadAll9.Text) = "" Then
                 cod_ = max_code_kargah()
             End If
             com.CommandText = "insert into p_kargah( code_kargah, shomare_kargah, name_kargah, radif_peyman, name_karfarma, code_sazeman, address, nerkhe_hage_bime, geyre_faal, sabt,flag ,  code_a, code_sh, code_b, code_da, code_dy)values( @code_kargah, @shomare_kargah, @name_kargah, @radif_peyman, @name_karfarma, @code_sazeman, @address, @nerkhe_hage_bime, @geyre_faal, @sabt,@flag ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
@@ -125,17 +125,17 @@ Partial Public Class A_Frm_Etelaate_Bime
         Else
             ' The update targets Val of the code box, not cod_. The two are equal whenever the box
             ' is not empty.
-            com.CommandText = " update p_kargah set shomare_kargah=@shomare_kargah, name_kargah=@name_kargah, radif_peyman=@radif_peyman, name_karfarma=@name_karfarma, code_sazeman=@code_sazeman, address=@address, nerkhe_hage_bime=@nerkhe_hage_bime, geyre_faal=@geyre_faal, sabt=@sabt,flag=@flag where code_kargah='" & Val(TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+            com.CommandText = " update p_kargah set shomare_kargah=@shomare_kargah, name_kargah=@name_kargah, radif_peyman=@radif_peyman, name_karfarma=@name_karfarma, code_sazeman=@code_sazeman, address=@address, nerkhe_hage_bime=@nerkhe_hage_bime, geyre_faal=@geyre_faal, sabt=@sabt,flag=@flag where code_kargah='" & Val(TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
         End If
-        com.Parameters.AddWithValue("@shomare_kargah", Trim(TextboxX_fensaroAll24.Text))
-        com.Parameters.AddWithValue("@name_kargah", Trim(TextboxX_fensaroAll1.Text))
-        com.Parameters.AddWithValue("@radif_peyman", Trim(TextboxX_fensaroAll10.Text))
+        com.Parameters.AddWithValue("@shomare_kargah", Trim(TextboxX_chekadAll24.Text))
+        com.Parameters.AddWithValue("@name_kargah", Trim(TextboxX_chekadAll1.Text))
+        com.Parameters.AddWithValue("@radif_peyman", Trim(TextboxX_chekadAll10.Text))
 
-        com.Parameters.AddWithValue("@name_karfarma", Trim(TextboxX_fensaroAll11.Text))
+        com.Parameters.AddWithValue("@name_karfarma", Trim(TextboxX_chekadAll11.Text))
         com.Parameters.AddWithValue("@code_sazeman", code_sazeman)
-        com.Parameters.AddWithValue("@address", Trim(TextboxX_fensaroAll12.Text))
+        com.Parameters.AddWithValue("@address", Trim(TextboxX_chekadAll12.Text))
         ' Val returns a Double. Empty or non-numeric text is stored as 0.
-        com.Parameters.AddWithValue("@nerkhe_hage_bime", Val(TextboxX_fensaroAll13.Text))
+        com.Parameters.AddWithValue("@nerkhe_hage_bime", Val(TextboxX_chekadAll13.Text))
         com.Parameters.AddWithValue("@geyre_faal", CheckBox1.Checked)
         ' Every save, insert or update, sets sabt to 1 and flag to 0.
         com.Parameters.AddWithValue("@sabt", 1)
@@ -150,19 +150,19 @@ Partial Public Class A_Frm_Etelaate_Bime
             ' This runs only after the save succeeds. It removes the FrmFlag row for this form
             ' name with "_1" appended, for the current user and this code. For a new record the
             ' code box is empty, so the code used is 0.
-            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & set_data.code_karbar & " and code =" & Val(TextboxX_fensaroAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & set_data.code_karbar & " and code =" & Val(TextboxX_chekadAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         Catch ex As System.Data.SqlClient.SqlException
             ' The match depends on the exact English server message text, including the constraint
             ' and database names. A different server language or database name stops it from
             ' matching.
             If InStr(ex.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_kargah_p_sazeman'. The conflict occurred in database 'Fensaro'") <> 0 Then
                 Pmsgbox.ShowMessage(1, "شعبه فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll6.Focus()
+                TextboxX_chekadAll6.Focus()
                 Exit Sub
             End If
         End Try
         ' The assigned code is announced only for inserts made from an empty code box.
-        If Trim(TextboxX_fensaroAll9.Text) = "" Then
+        If Trim(TextboxX_chekadAll9.Text) = "" Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق با کد " & cod_ & " ثبت شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
         reset_kargah()
@@ -186,7 +186,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         delete_kargah_chek = False
         Dim dt As New DataTable
         Dim str As String
-        str = "SELECT code_kargah FROM p_Ev_Ahkam_Sayer where code_taminejtemai ='" & Val(TextboxX_fensaroAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
+        str = "SELECT code_kargah FROM p_Ev_Ahkam_Sayer where code_taminejtemai ='" & Val(TextboxX_chekadAll9.Text) & "'" & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
         If str <> "" Then
             dt = objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
@@ -204,14 +204,14 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' delete.
     ''' </summary>
     Private Sub delete_kargah()
-        If Trim(TextboxX_fensaroAll9.Text) = "" Then
+        If Trim(TextboxX_chekadAll9.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا کد را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll9.Focus()
+            TextboxX_chekadAll9.Focus()
             Exit Sub
         End If
-        dt = objDbfunctions.FunQry("SELECT code_kargah FROM p_kargah where code_kargah ='" & Val(TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_kargah FROM p_kargah where code_kargah ='" & Val(TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            Pmsgbox.ShowMessage(1, " کد " & Val(TextboxX_fensaroAll9.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, " کد " & Val(TextboxX_chekadAll9.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If delete_kargah_chek() = False Then Exit Sub
@@ -224,8 +224,8 @@ Partial Public Class A_Frm_Etelaate_Bime
         Try
             ' The FrmFlag row is removed before the workplace row, using the same keys as in
             ' sabt_kargah.
-            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & set_data.code_karbar & " and code =" & Val(TextboxX_fensaroAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_kargah where code_kargah='" & Val(TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & set_data.code_karbar & " and code =" & Val(TextboxX_chekadAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_kargah where code_kargah='" & Val(TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             reset_kargah()
         Catch ex As Exception
             ' Any exception from either delete is reported as the record being in use.

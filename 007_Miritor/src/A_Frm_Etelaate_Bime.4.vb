@@ -17,15 +17,15 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub edit_kargah()
 
-        If Trim(Me.TextboxX_fensaroAll9.Text) = "" Then
+        If Trim(Me.TextboxX_chekadAll9.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا کد را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            Me.TextboxX_fensaroAll9.Focus()
+            Me.TextboxX_chekadAll9.Focus()
             Exit Sub
         End If
 
         ' Val turns the typed code into a number, so "12abc" looks up 12 and non-numeric text
         ' looks up 0. Every query on this form is scoped by the same five set_data codes.
-        dt = objDbfunctions.FunQry("SELECT code_kargah FROM p_kargah where code_kargah ='" & Val(Me.TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_kargah FROM p_kargah where code_kargah ='" & Val(Me.TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " اطلاعات فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             ' The row has gone, so the form is reset rather than left showing stale values.
@@ -34,7 +34,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
         ' Locks are keyed by form name plus "_1", the code, salmali '0' and the five scope codes.
         ' Rows of the current user are excluded, so the user's own lock never blocks them.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(Me.TextboxX_fensaroAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(Me.TextboxX_chekadAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " + Trim(dt.Rows(0).Item("NameKarbar").ToString) + " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             End If
             ' Repeats the lock check after the confirmation dialog, because another user may have
             ' taken the lock while the dialog was open.
-            dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(Me.TextboxX_fensaroAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(Me.TextboxX_chekadAll9.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " + Trim(dt.Rows(0).Item("NameKarbar").ToString) + " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -52,12 +52,12 @@ Partial Public Class A_Frm_Etelaate_Bime
 
                 ' The lock row is written before p_kargah is flagged, and both happen only after
                 ' the second check passes.
-                objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code_karbar & "','" & Me.Name.Trim & "_1','" & Val(Me.TextboxX_fensaroAll9.Text) & "','0','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
-                objDbfunctions.FunQry("update p_kargah set sabt='0',flag='1' where code_kargah='" & Val(Me.TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code_karbar & "','" & Me.Name.Trim & "_1','" & Val(Me.TextboxX_chekadAll9.Text) & "','0','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update p_kargah set sabt='0',flag='1' where code_kargah='" & Val(Me.TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                 ' Calls the edit-mode setter directly. set_sabt_kargah would read the flag='1'
                 ' just written and switch the form back to read-only.
                 set_sabt_edit_kargah()
-                Me.TextboxX_fensaroAll24.Focus()
+                Me.TextboxX_chekadAll24.Focus()
             End If
         End If
 
@@ -69,19 +69,19 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub set_sabt_edit_kargah()
 
-        Me.TextboxX_fensaroAll9.Enabled = False
+        Me.TextboxX_chekadAll9.Enabled = False
         saveToolStripButton1.Enabled = True
         deleteToolStripButton1.Enabled = True
         editToolStripButton1.Enabled = False
         newToolStripButton1.Enabled = False
-        Me.TextboxX_fensaroAll24.Enabled = True
+        Me.TextboxX_chekadAll24.Enabled = True
         Me.CheckBox1.Enabled = True
-        Me.TextboxX_fensaroAll1.Enabled = True
-        Me.TextboxX_fensaroAll10.Enabled = True
-        Me.TextboxX_fensaroAll6.Enabled = True
-        Me.TextboxX_fensaroAll11.Enabled = True
-        Me.TextboxX_fensaroAll12.Enabled = True
-        Me.TextboxX_fensaroAll13.Enabled = True
+        Me.TextboxX_chekadAll1.Enabled = True
+        Me.TextboxX_chekadAll10.Enabled = True
+        Me.TextboxX_chekadAll6.Enabled = True
+        Me.TextboxX_chekadAll11.Enabled = True
+        Me.TextboxX_chekadAll12.Enabled = True
+        Me.TextboxX_chekadAll13.Enabled = True
 
     End Sub
 
@@ -95,18 +95,18 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub set_sabt_kargah()
 
-        dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_kargah where code_kargah ='" & Val(Me.TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_kargah where code_kargah ='" & Val(Me.TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             If dt.Rows(0).Item(0) = True Or dt.Rows(0).Item(1) = True Then
-                Me.TextboxX_fensaroAll9.Enabled = True
-                Me.TextboxX_fensaroAll24.Enabled = False
+                Me.TextboxX_chekadAll9.Enabled = True
+                Me.TextboxX_chekadAll24.Enabled = False
                 Me.CheckBox1.Enabled = False
-                Me.TextboxX_fensaroAll1.Enabled = False
-                Me.TextboxX_fensaroAll10.Enabled = False
-                Me.TextboxX_fensaroAll6.Enabled = False
-                Me.TextboxX_fensaroAll11.Enabled = False
-                Me.TextboxX_fensaroAll12.Enabled = False
-                Me.TextboxX_fensaroAll13.Enabled = False
+                Me.TextboxX_chekadAll1.Enabled = False
+                Me.TextboxX_chekadAll10.Enabled = False
+                Me.TextboxX_chekadAll6.Enabled = False
+                Me.TextboxX_chekadAll11.Enabled = False
+                Me.TextboxX_chekadAll12.Enabled = False
+                Me.TextboxX_chekadAll13.Enabled = False
                 saveToolStripButton1.Enabled = False
                 deleteToolStripButton1.Enabled = False
                 editToolStripButton1.Enabled = True
@@ -115,19 +115,19 @@ Partial Public Class A_Frm_Etelaate_Bime
                 set_sabt_edit_kargah()
             End If
         Else
-            Me.TextboxX_fensaroAll9.Enabled = True
+            Me.TextboxX_chekadAll9.Enabled = True
             saveToolStripButton1.Enabled = True
             deleteToolStripButton1.Enabled = False
             editToolStripButton1.Enabled = False
             newToolStripButton1.Enabled = True
-            Me.TextboxX_fensaroAll24.Enabled = True
+            Me.TextboxX_chekadAll24.Enabled = True
             Me.CheckBox1.Enabled = True
-            Me.TextboxX_fensaroAll1.Enabled = True
-            Me.TextboxX_fensaroAll10.Enabled = True
-            Me.TextboxX_fensaroAll6.Enabled = True
-            Me.TextboxX_fensaroAll11.Enabled = True
-            Me.TextboxX_fensaroAll12.Enabled = True
-            Me.TextboxX_fensaroAll13.Enabled = True
+            Me.TextboxX_chekadAll1.Enabled = True
+            Me.TextboxX_chekadAll10.Enabled = True
+            Me.TextboxX_chekadAll6.Enabled = True
+            Me.TextboxX_chekadAll11.Enabled = True
+            Me.TextboxX_chekadAll12.Enabled = True
+            Me.TextboxX_chekadAll13.Enabled = True
 
         End If
 
@@ -140,43 +140,43 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' Runs on every change of the code box and reloads the whole form from p_kargah_show for that
     ''' code.
     ''' </summary>
-    Private Sub TextboxX_fensaroAll9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll9.TextChanged
+    Private Sub TextboxX_fensaroAll9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll9.TextChanged
 
 
         ' The column order here must match the Item(0)..Item(8) indices read below.
-        dt = objDbfunctions.FunQry("SELECT shomare_kargah,name_kargah,radif_peyman,name_karfarma,code_sazeman,name_shobe,address,nerkhe_hage_bime,geyre_faal from p_kargah_show where code_kargah='" & Val(Me.TextboxX_fensaroAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT shomare_kargah,name_kargah,radif_peyman,name_karfarma,code_sazeman,name_shobe,address,nerkhe_hage_bime,geyre_faal from p_kargah_show where code_kargah='" & Val(Me.TextboxX_chekadAll9.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
-            Me.TextboxX_fensaroAll24.Text = Trim(dt.Rows(0).Item(0).ToString)
-            Me.TextboxX_fensaroAll1.Text = Trim(dt.Rows(0).Item(1).ToString)
-            Me.TextboxX_fensaroAll10.Text = Trim(dt.Rows(0).Item(2).ToString)
-            Me.TextboxX_fensaroAll11.Text = Trim(dt.Rows(0).Item(3).ToString)
+            Me.TextboxX_chekadAll24.Text = Trim(dt.Rows(0).Item(0).ToString)
+            Me.TextboxX_chekadAll1.Text = Trim(dt.Rows(0).Item(1).ToString)
+            Me.TextboxX_chekadAll10.Text = Trim(dt.Rows(0).Item(2).ToString)
+            Me.TextboxX_chekadAll11.Text = Trim(dt.Rows(0).Item(3).ToString)
             ' The organisation code is kept in a field rather than a box; it is 0 when no row
             ' matches.
             code_sazeman = CInt(Val(dt.Rows(0).Item(4).ToString))
-            Me.TextboxX_fensaroAll6.Text = Trim(dt.Rows(0).Item(5).ToString)
-            Me.TextboxX_fensaroAll12.Text = Trim(dt.Rows(0).Item(6).ToString)
-            Me.TextboxX_fensaroAll13.Text = Trim(dt.Rows(0).Item(7).ToString)
+            Me.TextboxX_chekadAll6.Text = Trim(dt.Rows(0).Item(5).ToString)
+            Me.TextboxX_chekadAll12.Text = Trim(dt.Rows(0).Item(6).ToString)
+            Me.TextboxX_chekadAll13.Text = Trim(dt.Rows(0).Item(7).ToString)
             ' CBool on the stored value fails if geyre_faal is null.
             Me.CheckBox1.Checked = CBool(dt.Rows(0).Item(8))
         Else
             ' No row was found. A code above max_code_kargah() is rejected and cleared, while
             ' codes up to it fall through as new entries with the fields blanked.
-            If Val(Me.TextboxX_fensaroAll9.Text) > max_code_kargah() Then
+            If Val(Me.TextboxX_chekadAll9.Text) > max_code_kargah() Then
 
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_kargah() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextboxX_fensaroAll9.Clear()
-                Me.TextboxX_fensaroAll9.Focus()
+                Me.TextboxX_chekadAll9.Clear()
+                Me.TextboxX_chekadAll9.Focus()
                 Exit Sub
 
             End If
-            Me.TextboxX_fensaroAll24.Clear()
-            Me.TextboxX_fensaroAll1.Clear()
-            Me.TextboxX_fensaroAll10.Clear()
-            Me.TextboxX_fensaroAll11.Clear()
-            Me.TextboxX_fensaroAll6.Clear()
-            Me.TextboxX_fensaroAll12.Clear()
-            Me.TextboxX_fensaroAll13.Clear()
+            Me.TextboxX_chekadAll24.Clear()
+            Me.TextboxX_chekadAll1.Clear()
+            Me.TextboxX_chekadAll10.Clear()
+            Me.TextboxX_chekadAll11.Clear()
+            Me.TextboxX_chekadAll6.Clear()
+            Me.TextboxX_chekadAll12.Clear()
+            Me.TextboxX_chekadAll13.Clear()
             Me.CheckBox1.Checked = False
             code_sazeman = 0
         End If
@@ -185,8 +185,8 @@ Partial Public Class A_Frm_Etelaate_Bime
         set_sabt_kargah()
         ' Zero, negative or non-numeric codes are cleared only after the fields and mode have
         ' already been reset.
-        If Val(Me.TextboxX_fensaroAll9.Text) < 1 Then
-            Me.TextboxX_fensaroAll9.Clear()
+        If Val(Me.TextboxX_chekadAll9.Text) < 1 Then
+            Me.TextboxX_chekadAll9.Clear()
             Exit Sub
         End If
     End Sub
@@ -202,7 +202,7 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' While a record is being edited, the code box is disabled, so the grid cannot switch to
         ' another record.
-        If Me.TextboxX_fensaroAll9.Enabled = False Then Exit Sub
+        If Me.TextboxX_chekadAll9.Enabled = False Then Exit Sub
 
         If Me.DataGridView1.SelectedRows.Count < 1 Then
             Exit Sub
@@ -217,7 +217,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 reset_kargah()
                 Exit Sub
             End If
-            Me.TextboxX_fensaroAll9.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
+            Me.TextboxX_chekadAll9.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
             Me.DataGridView1.CurrentRow.Selected = True
 
 
@@ -248,7 +248,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' Enter or Down moves through the fields in order and Up moves back. The workshop number,
     ''' name, employer, branch and address cannot be left empty this way.
     ''' </summary>
-    Private Sub TextboxX_fensaroAll9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll9.KeyDown
+    Private Sub TextboxX_fensaroAll9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll9.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             Me.CheckBox1.Focus()
         End If
@@ -257,16 +257,16 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll24_KeyDown"
 
-    Private Sub TextboxX_fensaroAll24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll24.KeyDown
+    Private Sub TextboxX_fensaroAll24_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll24.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.CheckBox1.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(Me.TextboxX_fensaroAll24.Text) <> "" Then
-                Me.TextboxX_fensaroAll1.Focus()
+            If Trim(Me.TextboxX_chekadAll24.Text) <> "" Then
+                Me.TextboxX_chekadAll1.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا کد کارگاه را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextboxX_fensaroAll24.Focus()
+                Me.TextboxX_chekadAll24.Focus()
             End If
         End If
     End Sub
@@ -274,16 +274,16 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll1_KeyDown"
 
-    Private Sub TextboxX_fensaroAll1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll1.KeyDown
+    Private Sub TextboxX_fensaroAll1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll1.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll24.Focus()
+            Me.TextboxX_chekadAll24.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(Me.TextboxX_fensaroAll1.Text) <> "" Then
-                Me.TextboxX_fensaroAll10.Focus()
+            If Trim(Me.TextboxX_chekadAll1.Text) <> "" Then
+                Me.TextboxX_chekadAll10.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا نام کارگاه را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextboxX_fensaroAll1.Focus()
+                Me.TextboxX_chekadAll1.Focus()
             End If
 
         End If
@@ -292,28 +292,28 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll10_KeyDown"
 
-    Private Sub TextboxX_fensaroAll10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll10.KeyDown
+    Private Sub TextboxX_fensaroAll10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll10.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll1.Focus()
+            Me.TextboxX_chekadAll1.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            Me.TextboxX_fensaroAll11.Focus()
+            Me.TextboxX_chekadAll11.Focus()
         End If
     End Sub
 
 #End Region
 #Region "TextboxX_fensaroAll11_KeyDown"
 
-    Private Sub TextboxX_fensaroAll11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll11.KeyDown
+    Private Sub TextboxX_fensaroAll11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll11.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll10.Focus()
+            Me.TextboxX_chekadAll10.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Leaving the employer field with the branch still empty opens the branch picker
             ' straight away.
-            If Trim(Me.TextboxX_fensaroAll11.Text) <> "" Then
-                Me.TextboxX_fensaroAll6.Focus()
-                If Trim(Me.TextboxX_fensaroAll6.Text) = "" Then
+            If Trim(Me.TextboxX_chekadAll11.Text) <> "" Then
+                Me.TextboxX_chekadAll6.Focus()
+                If Trim(Me.TextboxX_chekadAll6.Text) = "" Then
                     My.Forms.F1_Frm_Sazeman.frm_name = "Form_kargah"
                     My.Forms.F1_Frm_Sazeman.ShowDialog()
                     ' Disposing lets My.Forms create a fresh picker the next time it is opened.
@@ -322,7 +322,7 @@ Partial Public Class A_Frm_Etelaate_Bime
 
             Else
                 Pmsgbox.ShowMessage(1, "لطفا نام کارفرما را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextboxX_fensaroAll11.Focus()
+                Me.TextboxX_chekadAll11.Focus()
             End If
 
         End If
@@ -331,20 +331,20 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll6_KeyDown"
 
-    Private Sub TextboxX_fensaroAll6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll6.KeyDown
+    Private Sub TextboxX_fensaroAll6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll6.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll11.Focus()
+            Me.TextboxX_chekadAll11.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(Me.TextboxX_fensaroAll6.Text) <> "" Then
-                Me.TextboxX_fensaroAll12.Focus()
+            If Trim(Me.TextboxX_chekadAll6.Text) <> "" Then
+                Me.TextboxX_chekadAll12.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا شعبه را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         End If
         ' F1 always opens the picker. On an empty branch, Enter or Down shows the error above and
         ' then opens the picker as well.
-        If e.KeyCode = Keys.F1 Or ((Trim(Me.TextboxX_fensaroAll6.Text) = "") And (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down)) Then
+        If e.KeyCode = Keys.F1 Or ((Trim(Me.TextboxX_chekadAll6.Text) = "") And (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down)) Then
             My.Forms.F1_Frm_Sazeman.frm_name = "Form_kargah"
             My.Forms.F1_Frm_Sazeman.ShowDialog()
             My.Forms.F1_Frm_Sazeman.Dispose()
@@ -354,16 +354,16 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll12_KeyDown"
 
-    Private Sub TextboxX_fensaroAll12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll12.KeyDown
+    Private Sub TextboxX_fensaroAll12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll12.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll6.Focus()
+            Me.TextboxX_chekadAll6.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(Me.TextboxX_fensaroAll12.Text) <> "" Then
-                Me.TextboxX_fensaroAll13.Focus()
+            If Trim(Me.TextboxX_chekadAll12.Text) <> "" Then
+                Me.TextboxX_chekadAll13.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا آدرس را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextboxX_fensaroAll12.Focus()
+                Me.TextboxX_chekadAll12.Focus()
             End If
         End If
     End Sub
@@ -371,9 +371,9 @@ Partial Public Class A_Frm_Etelaate_Bime
 #End Region
 #Region "TextboxX_fensaroAll13_KeyDown"
 
-    Private Sub TextboxX_fensaroAll13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll13.KeyDown
+    Private Sub TextboxX_fensaroAll13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll13.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.TextboxX_fensaroAll12.Focus()
+            Me.TextboxX_chekadAll12.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' A ToolStripButton is not a Control, so its strip is made active before Select can

@@ -8,8 +8,8 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub reset_bazneshastegi()
         ' Setting a space and then clearing makes the text change even when the box is already
         ' empty, so TextChanged always runs and the fields go back to their new-entry state.
-        TextboxX_fensaroAll7.Text = " "
-        TextboxX_fensaroAll7.Clear()
+        TextboxX_chekadAll7.Text = " "
+        TextboxX_chekadAll7.Clear()
         t1.Clear()
         dg_show_bazneshastegi()
         t1.Focus()
@@ -48,8 +48,8 @@ Partial Public Class A_Frm_Etelaate_Bime
         Dim code_makhfi As Integer
         ' If a code is loaded but the date box is empty, the stored date is read back so the date
         ' check below has something to test.
-        If TextboxX_fensaroAll7.Text <> "" And t1.Text = "" Then
-            t1.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Replace(Trim(TextboxX_fensaroAll7.Text), "'", "''") & "'", ClsFunction.DataType.[string]).ToString)
+        If TextboxX_chekadAll7.Text <> "" And t1.Text = "" Then
+            t1.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Replace(Trim(TextboxX_chekadAll7.Text), "'", "''") & "'", ClsFunction.DataType.[string]).ToString)
 
         End If
 
@@ -58,12 +58,12 @@ Partial Public Class A_Frm_Etelaate_Bime
             Exit Sub
         End If
 
-        If Trim(TextboxX_fensaroAll7.Text) = "" Then
+        If Trim(TextboxX_chekadAll7.Text) = "" Then
             dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
         Else
             ' When updating, the row's own code is excluded, so keeping its current date does not
             ' count as a duplicate.
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX_fensaroAll7.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX_chekadAll7.Text) & "' ", ClsFunction.DataType.DataTable)
         End If
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -84,10 +84,10 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' The duplicate check runs again after the confirmation dialog, because another user may
         ' save the same date while the dialog is open.
-        If Trim(TextboxX_fensaroAll7.Text) = "" Then
+        If Trim(TextboxX_chekadAll7.Text) = "" Then
             dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
         Else
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX_fensaroAll7.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX_chekadAll7.Text) & "' ", ClsFunction.DataType.DataTable)
         End If
 
         If dt.Rows.Count > 0 Then
@@ -95,16 +95,16 @@ Partial Public Class A_Frm_Etelaate_Bime
             t1.Focus()
             Exit Sub
         End If
-        code_makhfi = Val(TextboxX_fensaroAll7.Text)
+        code_makhfi = Val(TextboxX_chekadAll7.Text)
 
-        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_fensaroAll7.Text) & "'", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
 
         Dim cm = New SqlCommand
         cm.Connection = ClsFunction.setcon
         ' A new code is drawn only when the box is empty. A typed code that matches no row is
         ' inserted as typed.
         If dt.Rows.Count < 1 Then
-            If Trim(TextboxX_fensaroAll7.Text) = "" Then
+            If Trim(TextboxX_chekadAll7.Text) = "" Then
                 code_makhfi = max_code_bazneshastegi()
             End If
             cm.CommandText = "insert into p_darsade_bazneshastegi(tarikh_ejra,sahme_karfarma,sahme_karkonan,sabt,code_makhfi,flag,code_dastgah,Address )values(@tarikh_ejra,@sahme_karfarma,@sahme_karkonan,@sabt,@code_makhfi,@flag,@code_dastgah,@Address)"
@@ -148,9 +148,9 @@ Partial Public Class A_Frm_Etelaate_Bime
     End Sub
     Private Sub delete_bazneshastegi()
         If deleteToolStripButton3.Enabled = False Then Exit Sub
-        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_fensaroAll7.Text) & "'", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_fensaroAll7.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_darsade_bazneshastegi where code_makhfi ='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
@@ -161,7 +161,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             ' delete then succeeds.
             objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_3'  and   CodeKarbar =" & code_karbar & " and code ='" & Replace(Trim(t1.Text), "'", "''") & "' and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
-            objDbfunctions.FunQry("delete from p_darsade_bazneshastegi where code_makhfi='" & Val(TextboxX_fensaroAll7.Text) & "'", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_darsade_bazneshastegi where code_makhfi='" & Val(TextboxX_chekadAll7.Text) & "'", ClsFunction.DataType.DataTable)
             reset_bazneshastegi()
         Catch ex As Exception
             ' Every failure of the delete is reported with this single message.
@@ -215,7 +215,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         t2.Focus()
     End Sub
     Private Sub set_sabt_edit_bazneshastegi()
-        TextboxX_fensaroAll7.Enabled = False
+        TextboxX_chekadAll7.Enabled = False
         t1.Enabled = True
         saveToolStripButton1.Enabled = True
         deleteToolStripButton1.Enabled = True
@@ -234,7 +234,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_darsade_bazneshastegi where tarikh_ejra ='" & Replace(Trim(t1.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             If dt.Rows(0).Item(0) = True Or dt.Rows(0).Item(1) = True Then
-                TextboxX_fensaroAll7.Enabled = True
+                TextboxX_chekadAll7.Enabled = True
                 t1.Enabled = False
                 TextBoxX6.Enabled = False
                 TextBoxX8.Enabled = False
@@ -248,7 +248,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 set_sabt_edit_bazneshastegi()
             End If
         Else
-            TextboxX_fensaroAll7.Enabled = True
+            TextboxX_chekadAll7.Enabled = True
             t1.Enabled = True
             saveToolStripButton1.Enabled = True
             deleteToolStripButton1.Enabled = False
@@ -265,10 +265,10 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' Loads the row for the code in the box into the fields, or new-entry defaults when there is
     ''' no such row.
     ''' </summary>
-    Private Sub TextboxX_fensaroAll7_TextChanged(sender As Object, e As EventArgs) Handles TextboxX_fensaroAll7.TextChanged
+    Private Sub TextboxX_fensaroAll7_TextChanged(sender As Object, e As EventArgs) Handles TextboxX_chekadAll7.TextChanged
         Dim dt = New DataTable
 
-        dt = objDbfunctions.FunQry("SELECT sahme_karfarma,sahme_karkonan,tarikh_ejra,code_dastgah,Address from p_darsade_bazneshastegi where code_makhfi='" & Val(TextboxX_fensaroAll7.Text) & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sahme_karfarma,sahme_karkonan,tarikh_ejra,code_dastgah,Address from p_darsade_bazneshastegi where code_makhfi='" & Val(TextboxX_chekadAll7.Text) & "' ", ClsFunction.DataType.DataTable)
 
 
         If dt.Rows.Count > 0 Then
@@ -291,14 +291,14 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' A non-numeric or zero code is cleared. That raises this event once more with an empty
         ' box, which loads the defaults.
-        If Val(TextboxX_fensaroAll7.Text) < 1 Then
-            TextboxX_fensaroAll7.Clear()
+        If Val(TextboxX_chekadAll7.Text) < 1 Then
+            TextboxX_chekadAll7.Clear()
         End If
     End Sub
     Private Sub dg5_select()
         ' Grid picks are ignored while the code box is disabled, so selecting a row cannot
         ' overwrite fields that are being edited.
-        If TextboxX_fensaroAll7.Enabled = False Then Exit Sub
+        If TextboxX_chekadAll7.Enabled = False Then Exit Sub
 
         Try
             ' Column 0 of the grid holds the date. The row is checked first in case another user
@@ -312,7 +312,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             End If
 
             ' Column 4 holds the code. Setting it raises TextChanged, which loads the row.
-            TextboxX_fensaroAll7.Text = Trim(DataGridView5.CurrentRow.Cells(4).Value.ToString)
+            TextboxX_chekadAll7.Text = Trim(DataGridView5.CurrentRow.Cells(4).Value.ToString)
 
             DataGridView5.CurrentRow.Selected = True
         Catch ex As Exception

@@ -87,9 +87,9 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub reset_tamin_ejtemai()
         TextboxX3.Text = " "
         TextboxX3.Clear()
-        TextboxX_fensaroAll2.Clear()
+        TextboxX_chekadAll2.Clear()
         dg_show_tamin_ejtemai()
-        TextboxX_fensaroAll2.Focus()
+        TextboxX_chekadAll2.Focus()
         Try
             DataGridView2.CurrentRow.Selected = False
         Catch ex As Exception
@@ -100,26 +100,26 @@ Partial Public Class A_Frm_Etelaate_Bime
         Dim max_code_2 As Integer
         ' When editing a loaded record whose date box is empty, the stored date is read back by
         ' code_makhfi before it is validated.
-        If TextboxX_fensaroAll2.Text = "" And TextboxX3.Text <> "" Then TextboxX_fensaroAll2.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_tamin_ejtemai where code_makhfi ='" & Replace(Trim(TextboxX3.Text), "'", "''") & "'", ClsFunction.DataType.String).ToString)
-        If Not controle_tarikh_system(Trim(TextboxX_fensaroAll2.Text), "اجرا") Then
-            TextboxX_fensaroAll2.Focus()
+        If TextboxX_chekadAll2.Text = "" And TextboxX3.Text <> "" Then TextboxX_chekadAll2.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_tamin_ejtemai where code_makhfi ='" & Replace(Trim(TextboxX3.Text), "'", "''") & "'", ClsFunction.DataType.String).ToString)
+        If Not controle_tarikh_system(Trim(TextboxX_chekadAll2.Text), "اجرا") Then
+            TextboxX_chekadAll2.Focus()
             Exit Sub
         End If
         If Trim(TextboxX3.Text) = "" Then
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
         Else
             ' The current record is excluded by its own code, so saving an edit without changing
             ' the date is not counted as a duplicate.
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX3.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX3.Text) & "' ", ClsFunction.DataType.DataTable)
         End If
         If dt.Rows.Count > 0 Then
             ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll2.Focus()
+            TextboxX_chekadAll2.Focus()
             Exit Sub
         End If
         ' Year is read from characters 1–4 and month from 6–7, so the date needs a four-digit year
         ' and a one-character separator.
-        If in_Etelate_mahane(0, Val(Mid(TextboxX_fensaroAll2.Text, 1, 4)), Val(Mid(TextboxX_fensaroAll2.Text, 6, 2)), True, "") = True Then Exit Sub
+        If in_Etelate_mahane(0, Val(Mid(TextboxX_chekadAll2.Text, 1, 4)), Val(Mid(TextboxX_chekadAll2.Text, 6, 2)), True, "") = True Then Exit Sub
 
         ' Only Text is checked for presence, but the stored amounts are taken from Tag below, so
         ' both must be set.
@@ -138,16 +138,16 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' The duplicate-date and monthly checks are repeated after the confirmation because the
         ' dialog can stay open while other users save.
         If Trim(TextboxX3.Text) = "" Then
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
         Else
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX3.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "' and code_makhfi <> '" & Val(TextboxX3.Text) & "' ", ClsFunction.DataType.DataTable)
         End If
         If dt.Rows.Count > 0 Then
             ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll2.Focus()
+            TextboxX_chekadAll2.Focus()
             Exit Sub
         End If
-        If in_Etelate_mahane(0, Val(Mid(TextboxX_fensaroAll2.Text, 1, 4)), Val(Mid(TextboxX_fensaroAll2.Text, 6, 2)), True, "") = True Then Exit Sub
+        If in_Etelate_mahane(0, Val(Mid(TextboxX_chekadAll2.Text, 1, 4)), Val(Mid(TextboxX_chekadAll2.Text, 6, 2)), True, "") = True Then Exit Sub
 
         ' An empty TextboxX3 gives 0 here. The lookup then finds no row, so a new code is drawn
         ' from max_code_makhfi_ejtemai.
@@ -166,7 +166,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         Else
             cmd_savegroup.CommandText = " update p_tamin_ejtemai set tarikh_ejra=@tarikh_ejra,flag=@flag,hadagal_hogug=@hadagal_hogug,hadaksar_hogug=@hadaksar_hogug,sabt=@sabt where code_makhfi='" & Val(TextboxX3.Text) & "' "
         End If
-        cmd_savegroup.Parameters.AddWithValue("@tarikh_ejra", Trim(TextboxX_fensaroAll2.Text))
+        cmd_savegroup.Parameters.AddWithValue("@tarikh_ejra", Trim(TextboxX_chekadAll2.Text))
         cmd_savegroup.Parameters.AddWithValue("@hadagal_hogug", Val(TextBoxX_fensaroAll3.Tag))
         cmd_savegroup.Parameters.AddWithValue("@hadaksar_hogug", Val(TextBoxX_fensaroAll4.Tag))
         ' Saving sets sabt=1 and flag=0, undoing the sabt='0', flag='1' marking that edit puts on
@@ -230,15 +230,15 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' takes the lock, and then marks the row as being edited.
     ''' </summary>
     Private Sub edit_tamin_ejtemai()
-        If Trim(TextboxX_fensaroAll2.Text) = "" Then
+        If Trim(TextboxX_chekadAll2.Text) = "" Then
             ShowMessage(1, "لطفا تاریخ اجرا را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll2.Focus()
+            TextboxX_chekadAll2.Focus()
             Exit Sub
         End If
-        If in_Etelate_mahane(0, Val(Mid(TextboxX_fensaroAll2.Text, 1, 4)), Val(Mid(TextboxX_fensaroAll2.Text, 6, 2)), True, "") = True Then Exit Sub
+        If in_Etelate_mahane(0, Val(Mid(TextboxX_chekadAll2.Text, 1, 4)), Val(Mid(TextboxX_chekadAll2.Text, 6, 2)), True, "") = True Then Exit Sub
         ' The row is looked up by date, so a date changed in the box before pressing edit shows up
         ' as "deleted by another user".
-        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             ShowMessage(1, "اطلاعات فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             reset_tamin_ejtemai()
@@ -260,7 +260,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
 
         If ShowMessage(1, "آیا می خواهید اطلاعات فوق اصلاح شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
-        If in_Etelate_mahane(0, Val(Mid(TextboxX_fensaroAll2.Text, 1, 4)), Val(Mid(TextboxX_fensaroAll2.Text, 6, 2)), True, "") = True Then Exit Sub
+        If in_Etelate_mahane(0, Val(Mid(TextboxX_chekadAll2.Text, 1, 4)), Val(Mid(TextboxX_chekadAll2.Text, 6, 2)), True, "") = True Then Exit Sub
 
         ' The lock is checked again after the confirmation, since another user may have taken it
         ' while the dialog was open.
@@ -280,9 +280,9 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' The lock key is the form name plus "_2", the code, salmali '0', and the five set_data
         ' codes. Save and delete remove it with the same key.
         objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code_karbar & "','" & Me.Name.Trim & "_2','" & Val(TextboxX3.Text) & "','0','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
-        objDbfunctions.FunQry("update p_tamin_ejtemai set sabt='0',flag='1' where tarikh_ejra='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry("update p_tamin_ejtemai set sabt='0',flag='1' where tarikh_ejra='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
         set_sabt_edit_tamin_ejtemai()
-        TextboxX_fensaroAll3.Focus()
+        TextboxX_chekadAll3.Focus()
     End Sub
 
     ''' <summary>
@@ -291,13 +291,13 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Private Sub set_sabt_edit_tamin_ejtemai()
         TextboxX3.Enabled = False
-        TextboxX_fensaroAll2.Enabled = True
+        TextboxX_chekadAll2.Enabled = True
         saveToolStripButton1.Enabled = True
         deleteToolStripButton1.Enabled = True
         editToolStripButton1.Enabled = False
         newToolStripButton1.Enabled = False
-        TextboxX_fensaroAll3.Enabled = True
-        TextboxX_fensaroAll4.Enabled = True
+        TextboxX_chekadAll3.Enabled = True
+        TextboxX_chekadAll4.Enabled = True
     End Sub
 
 #End Region

@@ -5,20 +5,20 @@ Partial Public Class A_Frm_Etelaate_Bime
 
 #Region "ثبت تامین اجتماعی"
     ''' <summary>
-    ''' Sets the button and field state for the date in TextboxX_fensaroAll2. If a row for that
+    ''' Sets the button and field state for the date in TextboxX_chekadAll2. If a row for that
     ''' date has sabt or flag set, the fields are locked and only edit and new stay enabled. Other
     ''' existing rows are handled by set_sabt_edit_tamin_ejtemai. A date with no row opens new-entry
     ''' mode.
     ''' </summary>
     Private Sub set_sabt_tamin_ejtemai()
 
-        dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_fensaroAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_tamin_ejtemai where tarikh_ejra ='" & Replace(Trim(TextboxX_chekadAll2.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             If dt.Rows(0)(0) = True Or dt.Rows(0)(1) = True Then
                 TextboxX3.Enabled = True
-                TextboxX_fensaroAll2.Enabled = False
-                TextboxX_fensaroAll3.Enabled = False
-                TextboxX_fensaroAll4.Enabled = False
+                TextboxX_chekadAll2.Enabled = False
+                TextboxX_chekadAll3.Enabled = False
+                TextboxX_chekadAll4.Enabled = False
                 saveToolStripButton1.Enabled = False
                 deleteToolStripButton1.Enabled = False
                 editToolStripButton1.Enabled = True
@@ -28,13 +28,13 @@ Partial Public Class A_Frm_Etelaate_Bime
             End If
         Else
             TextboxX3.Enabled = True
-            TextboxX_fensaroAll2.Enabled = True
+            TextboxX_chekadAll2.Enabled = True
             saveToolStripButton1.Enabled = True
             deleteToolStripButton1.Enabled = False
             editToolStripButton1.Enabled = False
             newToolStripButton1.Enabled = True
-            TextboxX_fensaroAll3.Enabled = True
-            TextboxX_fensaroAll4.Enabled = True
+            TextboxX_chekadAll3.Enabled = True
+            TextboxX_chekadAll4.Enabled = True
         End If
 
     End Sub
@@ -44,18 +44,18 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         dt2 = objDbfunctions.FunQry("SELECT hadagal_hogug,hadaksar_hogug,tarikh_ejra from p_tamin_ejtemai where code_makhfi='" & Val(TextboxX3.Text) & "' ", ClsFunction.DataType.DataTable)
         If dt2.Rows.Count > 0 Then
-            TextboxX_fensaroAll3.Text = Val(dt2.Rows(0)(0).ToString)
-            TextboxX_fensaroAll4.Text = Val(dt2.Rows(0)(1).ToString)
-            TextboxX_fensaroAll2.Text = Trim(dt2.Rows(0)(2).ToString)
+            TextboxX_chekadAll3.Text = Val(dt2.Rows(0)(0).ToString)
+            TextboxX_chekadAll4.Text = Val(dt2.Rows(0)(1).ToString)
+            TextboxX_chekadAll2.Text = Trim(dt2.Rows(0)(2).ToString)
 
         Else
-            TextboxX_fensaroAll2.Clear()
-            TextboxX_fensaroAll3.Clear()
-            TextboxX_fensaroAll4.Clear()
+            TextboxX_chekadAll2.Clear()
+            TextboxX_chekadAll3.Clear()
+            TextboxX_chekadAll4.Clear()
         End If
 
         ' This runs after the fields are filled, because it looks up the state by the date just
-        ' loaded into TextboxX_fensaroAll2.
+        ' loaded into TextboxX_chekadAll2.
         set_sabt_tamin_ejtemai()
 
         ' Clearing happens after the lookup. When the text changes, Clear raises TextChanged once
@@ -102,51 +102,51 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub DataGridView2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyUp
         dg2_select()
     End Sub
-    Private Sub TextboxX_fensaroAll2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll2.KeyDown
+    Private Sub TextboxX_fensaroAll2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll2.KeyDown
         ' Enter or Down moves on only when controle_tarikh_system accepts the date. Otherwise
         ' focus stays on the date box.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            Dim tarikh As String = Trim(TextboxX_fensaroAll2.Text)
+            Dim tarikh As String = Trim(TextboxX_chekadAll2.Text)
             If controle_tarikh_system(tarikh, "اجرا") Then
-                TextboxX_fensaroAll3.Focus()
+                TextboxX_chekadAll3.Focus()
             Else
-                TextboxX_fensaroAll2.Focus()
+                TextboxX_chekadAll2.Focus()
             End If
 
         End If
 
     End Sub
-    Private Sub TextboxX_fensaroAll3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll3.KeyDown
+    Private Sub TextboxX_fensaroAll3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll3.KeyDown
         If e.KeyCode = Keys.Up Then
-            TextboxX_fensaroAll2.Focus()
+            TextboxX_chekadAll2.Focus()
         End If
         ' Focus moves on only when the field is non-empty. The value itself is not checked as a
         ' number here.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(TextboxX_fensaroAll3.Text) <> "" Then
-                TextboxX_fensaroAll4.Focus()
+            If Trim(TextboxX_chekadAll3.Text) <> "" Then
+                TextboxX_chekadAll4.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا حداقل حقوق را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll3.Focus()
+                TextboxX_chekadAll3.Focus()
             End If
 
 
         End If
 
     End Sub
-    Private Sub TextboxX_fensaroAll4_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll4.KeyDown
+    Private Sub TextboxX_fensaroAll4_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll4.KeyDown
         If e.KeyCode = Keys.Up Then
-            TextboxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            If Trim(TextboxX_fensaroAll4.Text) <> "" Then
+            If Trim(TextboxX_chekadAll4.Text) <> "" Then
                 ' The navigator must become the active control before Select, or the toolstrip
                 ' button does not receive focus.
                 Me.ActiveControl = BindingNavigator1
                 saveToolStripButton1.Select()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا حداکثر حقوق را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll4.Focus()
+                TextboxX_chekadAll4.Focus()
             End If
 
 

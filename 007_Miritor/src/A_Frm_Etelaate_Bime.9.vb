@@ -2,15 +2,15 @@ Partial Public Class A_Frm_Etelaate_Bime
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Saves the form as one p_khadamat_darmani row. TextboxX_fensaroAll5 holds the code_makhfi of
+    ''' Saves the form as one p_khadamat_darmani row. TextboxX_chekadAll5 holds the code_makhfi of
     ''' the loaded record; when it is empty, a new row is inserted.
     ''' </summary>
     Private Sub sabt_khadamat_darmani()
 
         ' When editing with the date box empty, the stored date is loaded first, so the date,
         ' duplicate and closed-month checks below use the record's own date.
-        If TextboxX_fensaroAll5.Text <> "" And TextBoxX27.Text = "" Then
-            TextBoxX27.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" + Replace(Trim(TextboxX_fensaroAll5.Text), "'", "''") + "'", ClsFunction.DataType.[string]).ToString)
+        If TextboxX_chekadAll5.Text <> "" And TextBoxX27.Text = "" Then
+            TextBoxX27.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" + Replace(Trim(TextboxX_chekadAll5.Text), "'", "''") + "'", ClsFunction.DataType.[string]).ToString)
         End If
         If DateFunction.controle_tarikh_system(Trim(TextBoxX27.Text), "اجرا") = False Then
             TextBoxX27.Focus()
@@ -19,10 +19,10 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         ' Duplicate-date check. When editing, the record itself is excluded by code_makhfi, so
         ' re-saving a row with an unchanged date is not reported as a duplicate.
-        If Trim(TextboxX_fensaroAll5.Text) = "" Then
+        If Trim(TextboxX_chekadAll5.Text) = "" Then
             dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "'  ", ClsFunction.DataType.DataTable)
         Else
-            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "' and code_makhfi <> '" & Val(TextboxX_fensaroAll5.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "' and code_makhfi <> '" & Val(TextboxX_chekadAll5.Text) & "' ", ClsFunction.DataType.DataTable)
         End If
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -48,10 +48,10 @@ Partial Public Class A_Frm_Etelaate_Bime
             If MyRecord.in_Etelate_mahane(0, Val(Mid(TextBoxX27.Text, 1, 4)), Val(Mid(TextBoxX27.Text, 6, 2)), True, "") = True Then
                 Exit Sub
             End If
-            If Trim(TextboxX_fensaroAll5.Text) = "" Then
+            If Trim(TextboxX_chekadAll5.Text) = "" Then
                 dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "'  ", ClsFunction.DataType.DataTable)
             Else
-                dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "' and code_makhfi <> '" & Val(TextboxX_fensaroAll5.Text) & "' ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where tarikh_ejra ='" + Replace(Trim(TextBoxX27.Text), "'", "''") + "' and code_makhfi <> '" & Val(TextboxX_chekadAll5.Text) & "' ", ClsFunction.DataType.DataTable)
             End If
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -61,14 +61,14 @@ Partial Public Class A_Frm_Etelaate_Bime
                 Dim maxId As Integer
                 ' Val of an empty box is 0. That 0 is replaced only when the box is empty, so a
                 ' typed code that matches no row is inserted under that same code.
-                maxId = Val(TextboxX_fensaroAll5.Text)
-                dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_fensaroAll5.Text) & "'", ClsFunction.DataType.DataTable)
+                maxId = Val(TextboxX_chekadAll5.Text)
+                dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.DataTable)
                 Dim cmd = New SqlClient.SqlCommand
                 cmd.Connection = ClsFunction.setcon()
                 ' Insert or update is chosen by whether a row with this code_makhfi exists, not by
                 ' whether the box is empty.
                 If dt.Rows.Count < 1 Then
-                    If Trim(TextboxX_fensaroAll5.Text) = "" Then
+                    If Trim(TextboxX_chekadAll5.Text) = "" Then
                         maxId = max_code_darmani()
                     End If
 
@@ -77,7 +77,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                     ' WHERE text instead, so an existing row keeps its code.
                     cmd.Parameters.AddWithValue("@code_makhfi", maxId)
                 Else
-                    cmd.CommandText = " update p_khadamat_darmani set  tarikh_ejra=@tarikh_ejra,code_shenasai=@code_shenasai, noe_edare=@noe_edare, mablag_a1=@mablag_a1, mablag_a2=@mablag_a2, darsad_a1=@darsad_a1, darsad_a2=@darsad_a2, mablag_b1=@mablag_b1, mablag_b2=@mablag_b2, darsad_b1=@darsad_b1, darsad_b2=@darsad_b2, mablag_c1=@mablag_c1,mablag_c2=@mablag_c2, darsad_c1=@darsad_c1, darsad_c2=@darsad_c2, mablag_d1=@mablag_d1, mablag_d2=@mablag_d2, darsad_d1=@darsad_d1, darsad_d2=@darsad_d2, sabt=@sabt,flag=@flag where code_makhfi ='" & Val(TextboxX_fensaroAll5.Text) & "' "
+                    cmd.CommandText = " update p_khadamat_darmani set  tarikh_ejra=@tarikh_ejra,code_shenasai=@code_shenasai, noe_edare=@noe_edare, mablag_a1=@mablag_a1, mablag_a2=@mablag_a2, darsad_a1=@darsad_a1, darsad_a2=@darsad_a2, mablag_b1=@mablag_b1, mablag_b2=@mablag_b2, darsad_b1=@darsad_b1, darsad_b2=@darsad_b2, mablag_c1=@mablag_c1,mablag_c2=@mablag_c2, darsad_c1=@darsad_c1, darsad_c2=@darsad_c2, mablag_d1=@mablag_d1, mablag_d2=@mablag_d2, darsad_d1=@darsad_d1, darsad_d2=@darsad_d2, sabt=@sabt,flag=@flag where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "' "
                 End If
 
                 cmd.Parameters.AddWithValue("@tarikh_ejra", Trim(TextBoxX27.Text))
@@ -195,13 +195,13 @@ Partial Public Class A_Frm_Etelaate_Bime
         End If
     End Sub
     ''' <summary>
-    ''' Deletes the row whose code_makhfi is in TextboxX_fensaroAll5, but only if that row exists
+    ''' Deletes the row whose code_makhfi is in TextboxX_chekadAll5, but only if that row exists
     ''' and the user confirms.
     ''' </summary>
     Private Sub delete_khadamat_darmani()
-        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_fensaroAll5.Text) & "'", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_fensaroAll5.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
@@ -210,7 +210,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' Any exception during the delete is shown as "in use, cannot be deleted", whatever its
         ' actual cause.
         Try
-            objDbfunctions.FunQry("delete from p_khadamat_darmani where code_makhfi='" & Val(TextboxX_fensaroAll5.Text) & "'", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_khadamat_darmani where code_makhfi='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.DataTable)
             reset_khadamat_darmani()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

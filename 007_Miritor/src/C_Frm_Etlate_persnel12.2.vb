@@ -65,10 +65,10 @@ Partial Public Class C_Frm_Etlate_persnel12
         End If
 
         ' The mobile number is optional, but if given it needs at least 11 characters.
-        If Len(TextboxX_fensaroAll2.Text) < 11 And TextboxX_fensaroAll2.Text <> "" Then
+        If Len(TextboxX_chekadAll2.Text) < 11 And TextboxX_chekadAll2.Text <> "" Then
             Pmsgbox.ShowMessage(1, "شماره موبایل نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error,
                   MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll2.Focus() : Exit Sub
+            TextboxX_chekadAll2.Focus() : Exit Sub
         End If
 
         Dim cod As Integer
@@ -261,7 +261,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
         cmd.Parameters.AddWithValue("@flag", 0)
 
-        cmd.Parameters.AddWithValue("@monbaile", Trim(TextboxX_fensaroAll2.Text))
+        cmd.Parameters.AddWithValue("@monbaile", Trim(TextboxX_chekadAll2.Text))
         Try
 
             cmd.ExecuteNonQuery()

@@ -28,7 +28,7 @@ Partial Public Class C_Frm_Etlate_persnel12
                 TextBox1.Enabled = True
                 TextBox2.Enabled = False
                 TextboxX_chekadAll1.Enabled = False
-                TextboxX_fensaroAll2.Enabled = False
+                TextboxX_chekadAll2.Enabled = False
                 TextBox3.Enabled = False
                 TextBox4.Enabled = False
                 TextBox5.Enabled = False
@@ -65,7 +65,7 @@ Partial Public Class C_Frm_Etlate_persnel12
             TextBox1.Enabled = True
             TextBox2.Enabled = True
             TextboxX_chekadAll1.Enabled = True
-            TextboxX_fensaroAll2.Enabled = True
+            TextboxX_chekadAll2.Enabled = True
             TextBox3.Enabled = True
             TextBox4.Enabled = True
             TextBox5.Enabled = True
@@ -167,15 +167,15 @@ Partial Public Class C_Frm_Etlate_persnel12
             TextboxX_chekadAll1.Visible = False
             ' This disabling is temporary, because set_sabt_p at the end re-enables this box for
             ' an unknown code.
-            TextboxX_fensaroAll2.Enabled = False
+            TextboxX_chekadAll2.Enabled = False
         End If
         dt = objDbfunctions.FunQry("SELECT DateG_fal,UserName,Pas,monbaile from p_etlate_persnel where code_p=N'" & Replace(Trim(TextBox1.Text), "'", "''") & "'   and code_a='" & SqlLiteral(set_data.code_a) & "'  and code_sh='" & SqlLiteral(set_data.code_sh) & "' and code_b='" & SqlLiteral(set_data.code_b) & "' and code_da='" & SqlLiteral(set_data.code_da) & "' and code_dy='" & SqlLiteral(set_data.code_dy) & "'  ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             TextboxX_chekadAll1.Text = Trim(dt.Rows(0)(0).ToString)
-            TextboxX_fensaroAll2.Text = Trim(dt.Rows(0)(3).ToString)
+            TextboxX_chekadAll2.Text = Trim(dt.Rows(0)(3).ToString)
         Else
             TextboxX_chekadAll1.Clear()
-            TextboxX_fensaroAll2.Clear()
+            TextboxX_chekadAll2.Clear()
         End If
         ' Runs last so the enabled state matches the code just loaded and overrides any enabling
         ' or disabling done above.

@@ -402,7 +402,7 @@ Partial Public Class C_Frm_Etlate_persnel12
                 ComboBox2.Focus()
             Else
                 e.Handled = True
-                TextboxX_fensaroAll2.Focus()
+                TextboxX_chekadAll2.Focus()
 
             End If
 
@@ -417,7 +417,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub TextboxX_fensaroAll2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll2.KeyDown
+    Private Sub TextboxX_fensaroAll2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll2.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox2.Focus()
 

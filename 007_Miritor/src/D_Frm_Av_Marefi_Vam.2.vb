@@ -71,7 +71,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         dg_show_vam()
         Try
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
         End Try
         set_sabt_vam()

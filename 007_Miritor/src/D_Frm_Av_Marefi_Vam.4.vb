@@ -139,9 +139,9 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 ' The selected name is copied into the TabItem2 and TabItem3 fields so those tabs
                 ' work on the same loan.
                 TextBoxX5.Text = Trim(DataGridView2.CurrentRow.Cells.Item(0).Value.ToString)
-                TextboxX_fensaroAll3.Text = Trim(DataGridView2.CurrentRow.Cells.Item(0).Value.ToString)
+                TextboxX_chekadAll3.Text = Trim(DataGridView2.CurrentRow.Cells.Item(0).Value.ToString)
 
-                TextboxX_fensaroAll2.Clear()
+                TextboxX_chekadAll2.Clear()
                 Call set_sabt_vam()
 
             Case "TabItem2"
@@ -156,9 +156,9 @@ Partial Public Class D_Frm_Av_Marefi_Vam
 
 
                 ' The TabItem3 name is kept the same as the loan shown on TabItem2.
-                TextboxX_fensaroAll3.Text = Trim(TextBoxX5.Text)
+                TextboxX_chekadAll3.Text = Trim(TextBoxX5.Text)
                 Try
-                    TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells.Item(1).Value.ToString)
+                    TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells.Item(1).Value.ToString)
                 Catch ex As Exception
 
                 End Try
@@ -166,7 +166,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
 
             Case "TabItem3"
                 ' Selection is ignored while a feature entry is pending.
-                If TextboxX_fensaroAll1.Enabled = False Then Exit Sub
+                If TextboxX_chekadAll1.Enabled = False Then Exit Sub
                 Try
                     ' Cell 10 holds code_makhfi, the key of the feature row; the Try covers an
                     ' empty grid with no current row.
@@ -177,7 +177,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                         Exit Sub
                     End If
 
-                    TextboxX_fensaroAll1.Text = Trim(DataGridView4.CurrentRow.Cells.Item(10).Value.ToString)
+                    TextboxX_chekadAll1.Text = Trim(DataGridView4.CurrentRow.Cells.Item(10).Value.ToString)
                     DataGridView4.CurrentRow.Selected = True
                 Catch ex As Exception
 
@@ -287,7 +287,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         Try
             ' The Try covers an empty grid, where CurrentRow is Nothing.
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
 
         End Try
@@ -332,7 +332,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         Try
             DataGridView3.Rows(0).Selected = True
             Me.ActiveControl = DataGridView3
-            TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells.Item(1).Value.ToString)
+            TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells.Item(1).Value.ToString)
         Catch ex As Exception
 
         End Try
@@ -371,7 +371,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             Case "TabItem3"
                 ' On TabItem3 a disabled code box means an entry is being made and is not yet
                 ' saved.
-                If TextboxX_fensaroAll1.Enabled = False Then
+                If TextboxX_chekadAll1.Enabled = False Then
                     Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     e.Cancel = True
                     Exit Sub

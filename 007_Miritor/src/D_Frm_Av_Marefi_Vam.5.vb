@@ -49,7 +49,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             TabControl2.SelectedTab = TabItem1
             Pmsgbox.ShowMessage(1, "لطفا وام را انتخاب نمائید", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
             System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
-        ElseIf Not allow_tabChenge And TabControl2.SelectedTab.Name = "TabItem3" And (DataGridView3.SelectedRows.Count = 0 Or Trim(TextboxX_fensaroAll2.Text) = "") Then
+        ElseIf Not allow_tabChenge And TabControl2.SelectedTab.Name = "TabItem3" And (DataGridView3.SelectedRows.Count = 0 Or Trim(TextboxX_chekadAll2.Text) = "") Then
             TabControl2.SelectedTab = TabItem2
             Pmsgbox.ShowMessage(1, "لطفا نوع استخدام را انتخاب نمائید", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
             System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
@@ -133,17 +133,17 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 Try
                     ' The name is copied only when the current row is actually selected. An
                     ' OverflowException leaves the previous text; any other failure clears it.
-                    If DataGridView3.CurrentRow.Selected Then TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
-                    TextboxX_fensaroAll3.Text = Trim(TextBoxX5.Text)
+                    If DataGridView3.CurrentRow.Selected Then TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                    TextboxX_chekadAll3.Text = Trim(TextBoxX5.Text)
                 Catch exn As System.OverflowException
                 Catch ex As Exception
-                    TextboxX_fensaroAll2.Clear()
+                    TextboxX_chekadAll2.Clear()
                 End Try
 
             Case "TabItem3"
                 ' ButtonX1_Click disables this box after inserting a row while the detail fields
                 ' are editable. Leaving the third tab is then refused until a save re-enables it.
-                If Not TextboxX_fensaroAll1.Enabled Then
+                If Not TextboxX_chekadAll1.Enabled Then
                     Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است ", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
               System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
                     e.Cancel = True
@@ -223,7 +223,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
 
             ' Sorting drops the selection, so the copied employment name is cleared to match.
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
 
         End Try
@@ -336,7 +336,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
     Private Function sabte_farii() As Boolean
         ' A row is inserted only when the box holds no code and is enabled. Otherwise this returns
         ' True without writing, so repeated clicks reuse the code already shown.
-        If Val(TextboxX_fensaroAll1.Text) = 0 And TextboxX_fensaroAll1.Enabled Then
+        If Val(TextboxX_chekadAll1.Text) = 0 And TextboxX_chekadAll1.Enabled Then
             Dim sqlcom As New SqlCommand
             Dim code As Integer
             sqlcom.Connection = setcon()
@@ -345,7 +345,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             ' succeeds. A failed insert leaves the box at 0.
             code = max_code_makhfi_khososiat()
             sqlcom.Parameters.AddWithValue("@code_makhfi", code)
-            sqlcom.Parameters.AddWithValue("@name_vam", Trim(TextboxX_fensaroAll3.Text))
+            sqlcom.Parameters.AddWithValue("@name_vam", Trim(TextboxX_chekadAll3.Text))
             sqlcom.Parameters.AddWithValue("@code_estekhdam", Val(DataGridView3.CurrentRow.Cells(0).Value.ToString))
             sqlcom.Parameters.AddWithValue("@sale_sodor", Trim(TextBoxX1.Text))
             ' The month is the list position plus one: index 0 gives 1, index 11 gives 12, and no
@@ -370,7 +370,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             sqlcom.Parameters.AddWithValue("@sabt", 0)
             Try
                 sqlcom.ExecuteNonQuery()
-                TextboxX_fensaroAll1.Text = code
+                TextboxX_chekadAll1.Text = code
             Catch exsql As Data.SqlClient.SqlException
                 ' The foreign-key failures are recognised by matching the server's message text.
                 ' Any other SqlException returns False without a message.
@@ -394,14 +394,14 @@ Partial Public Class D_Frm_Av_Marefi_Vam
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         If sabte_farii() Then
             D_Frm_Av_mazaya_Mohasebat.frm_name = "vam"
-            ' The dialog receives the employment code and the row code from TextboxX_fensaroAll1,
+            ' The dialog receives the employment code and the row code from TextboxX_chekadAll1,
             ' so the insert must come first.
             D_Frm_Av_mazaya_Mohasebat.code_estakhdam = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
-            D_Frm_Av_mazaya_Mohasebat.code_khososiat = Val(TextboxX_fensaroAll1.Text)
-            D_Frm_Av_mazaya_Mohasebat.TextboxX_fensaroAll2.Text = Trim(TextboxX_fensaroAll2.Text)
+            D_Frm_Av_mazaya_Mohasebat.code_khososiat = Val(TextboxX_chekadAll1.Text)
+            D_Frm_Av_mazaya_Mohasebat.TextboxX_chekadAll2.Text = Trim(TextboxX_chekadAll2.Text)
             D_Frm_Av_mazaya_Mohasebat.LabelX1.Text = "وام"
             D_Frm_Av_mazaya_Mohasebat.Text = "                                                                                                 روش محاسبه وام کارفرما"
-            D_Frm_Av_mazaya_Mohasebat.TextBoxX16.Text = Trim(TextboxX_fensaroAll3.Text)
+            D_Frm_Av_mazaya_Mohasebat.TextBoxX16.Text = Trim(TextboxX_chekadAll3.Text)
             D_Frm_Av_mazaya_Mohasebat.ShowDialog()
 
             ' When the dialog asks for a reset, the third tab is cleared and the focus handling
@@ -419,7 +419,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 SaveToolStripButton.Select()
             End If
             If TextBoxX1.Enabled Then _
-            TextboxX_fensaroAll1.Enabled = False
+            TextboxX_chekadAll1.Enabled = False
         End If
     End Sub
 

@@ -30,21 +30,21 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         ' A row is keyed by code_makhfi, name_vam and code_estekhdam together. If no row has that
         ' key, the save inserts; otherwise it updates. DataGridView3 must have a current row, or
         ' this line throws.
-        dt = objDbfunctions.FunQry("SELECT mahe_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT mahe_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = setcon()
         If dt.Rows.Count < 1 Then
             cmd.CommandText = "insert into p_av_vam_khososiat(name_vam, code_estekhdam, code_makhfi, sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, sagfe_vam, maliat, anbashtgar, entegal,  estegrar, sabt, geyre_faal)" & _
                       "values(@name_vam, @code_estekhdam, @code_makhfi, @sale_sodor, @mahe_sodor, @sale_ejra, @mahe_ejra, @sagfe_vam, @maliat, @anbashtgar, @entegal,  @estegrar, @sabt, @geyre_faal)"
             ' An insert takes its code from max_code_makhfi_khososiat, not from
-            ' TextboxX_fensaroAll1, so a new row may not get the number typed in the box.
+            ' TextboxX_chekadAll1, so a new row may not get the number typed in the box.
             cmd.Parameters.AddWithValue("@code_makhfi", max_code_makhfi_khososiat)
-            cmd.Parameters.AddWithValue("@name_vam", Trim(TextboxX_fensaroAll3.Text))
+            cmd.Parameters.AddWithValue("@name_vam", Trim(TextboxX_chekadAll3.Text))
             cmd.Parameters.AddWithValue("@code_estekhdam", Val(DataGridView3.CurrentRow.Cells(0).Value.ToString))
         Else
             ' The update changes only the detail columns. The three key columns stay as they are.
-            cmd.CommandText = " update p_av_vam_khososiat set sale_sodor=@sale_sodor, mahe_sodor=@mahe_sodor, sale_ejra=@sale_ejra, mahe_ejra=@mahe_ejra, sagfe_vam=@sagfe_vam, maliat=@maliat, anbashtgar=@anbashtgar, entegal=@entegal,  estegrar=@estegrar, sabt=@sabt, geyre_faal=@geyre_faal where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = @name_vam and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  "
-            cmd.Parameters.AddWithValue("@name_vam", Trim(TextboxX_fensaroAll3.Text))
+            cmd.CommandText = " update p_av_vam_khososiat set sale_sodor=@sale_sodor, mahe_sodor=@mahe_sodor, sale_ejra=@sale_ejra, mahe_ejra=@mahe_ejra, sagfe_vam=@sagfe_vam, maliat=@maliat, anbashtgar=@anbashtgar, entegal=@entegal,  estegrar=@estegrar, sabt=@sabt, geyre_faal=@geyre_faal where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = @name_vam and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  "
+            cmd.Parameters.AddWithValue("@name_vam", Trim(TextboxX_chekadAll3.Text))
         End If
         cmd.Parameters.AddWithValue("@sale_sodor", Trim(TextBoxX1.Text))
         ' Months are stored 1-based: SelectedIndex 0 is saved as 1. With nothing selected, the
@@ -106,7 +106,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         End If
         ' A missing row is reported before asking for confirmation. Any exception from the delete
         ' shows one fixed message and leaves the fields unchanged.
-        dt = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " تاریخ صدور فوق موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             Exit Sub
@@ -116,7 +116,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             Exit Sub
         End If
         Try
-            objDbfunctions.FunQry("delete from p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
             reset_khososiat()
 
         Catch ex As Exception
@@ -134,7 +134,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         End If
         ' The row is reloaded first. If it is gone, the form is reset instead of locking a key
         ' that no longer exists.
-        dt = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " اطلاعات فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             reset_khososiat()
@@ -144,7 +144,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         tbl = "p_av_vam_khososiat"
         ' The lock key is name_vam~code_estekhdam~code_makhfi, an order that differs from the SQL
         ' filter. Keep it the same in both calls.
-        If MyRecord.Edit_Enable(tbl, Trim(TextboxX_fensaroAll3.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_fensaroAll1.Text)) = False Then
+        If MyRecord.Edit_Enable(tbl, Trim(TextboxX_chekadAll3.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_chekadAll1.Text)) = False Then
             Exit Sub
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق اصلاح شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = MsgBoxResult.No Then
@@ -153,12 +153,12 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         tbl = "p_av_vam_khososiat"
         ' The lock is checked again after the user answers the dialog, because the answer can take
         ' any length of time.
-        If MyRecord.Edit_Enable(tbl, Trim(TextboxX_fensaroAll3.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_fensaroAll1.Text)) = False Then
+        If MyRecord.Edit_Enable(tbl, Trim(TextboxX_chekadAll3.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_chekadAll1.Text)) = False Then
             Exit Sub
         End If
         ' Clearing sabt reopens the row. set_sabt_khososiat then reads the flag back and enables
         ' the fields to match.
-        objDbfunctions.FunQry("update p_av_vam_khososiat set sabt='0' where  code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        objDbfunctions.FunQry("update p_av_vam_khososiat set sabt='0' where  code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         set_sabt_khososiat()
         TextBoxX1.Focus()
     End Sub
@@ -171,11 +171,11 @@ Partial Public Class D_Frm_Av_Marefi_Vam
     ''' and edit are off.
     ''' </summary>
     Private Sub set_sabt_khososiat()
-        dt = objDbfunctions.FunQry("SELECT sabt FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sabt FROM p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
 
         If dt.Rows.Count() > 0 Then
             If dt.Rows(0).Item(0) = True Then
-                TextboxX_fensaroAll1.Enabled = True
+                TextboxX_chekadAll1.Enabled = True
                 TextBoxX1.Enabled = False
                 TextBoxX11.Enabled = False
                 ComboBox1.Enabled = False
@@ -195,7 +195,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 ' Edit is offered only when this row's issue year and month equal the
                 ' p_max_salsodore_vam entry for the same loan and employment type. If that query
                 ' returns no row, the edit button keeps whatever state it had before.
-                dt = objDbfunctions.FunQry("SELECT  sale_sodor, mahe_sodor  FROM   p_max_salsodore_vam where name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'", DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT  sale_sodor, mahe_sodor  FROM   p_max_salsodore_vam where name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'", DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     If Val(dt.Rows(0)(0).ToString) = Val(TextBoxX1.Text) And Val(dt.Rows(0)(1).ToString) = Val(ComboBox1.SelectedIndex + 1) Then
                         editToolStripButton.Enabled = True
@@ -206,7 +206,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 NewToolStripButton.Enabled = True
             Else
 
-                TextboxX_fensaroAll1.Enabled = False
+                TextboxX_chekadAll1.Enabled = False
                 SaveToolStripButton.Enabled = True
                 deleteToolStripButton.Enabled = True
                 editToolStripButton.Enabled = False
@@ -224,7 +224,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 CheckBoxX9.Enabled = True
             End If
         Else
-            TextboxX_fensaroAll1.Enabled = True
+            TextboxX_chekadAll1.Enabled = True
             SaveToolStripButton.Enabled = True
             deleteToolStripButton.Enabled = False
             editToolStripButton.Enabled = False
@@ -260,13 +260,13 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         DataGridView1.HorizontalScrollingOffset = DataGridView4.HorizontalScrollingOffset
     End Sub
 
-    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll1.TextChanged
+    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll1.TextChanged
         ' This local dt hides the form field dt, so the query here leaves the field unchanged.
         Dim dt As New DataTable
 
 
         dt = objDbfunctions.FunQry("SELECT sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, sagfe_vam, maliat, anbashtgar, entegal, estegrar, geyre_faal " & _
-                                   " from p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_fensaroAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+                                   " from p_av_vam_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_vam = N'" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             TextBoxX1.Text = Trim(dt.Rows(0)(0).ToString)
             ' The reverse of the 1-based save: a stored month of 1 selects index 0.
@@ -300,8 +300,8 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         set_sabt_khososiat()
         ' Val gives 0 for non-numeric text, so any entry below 1 clears the box. Clearing raises
         ' TextChanged once more and loads the no-row defaults.
-        If Val(TextboxX_fensaroAll1.Text) < 1 Then
-            TextboxX_fensaroAll1.Clear()
+        If Val(TextboxX_chekadAll1.Text) < 1 Then
+            TextboxX_chekadAll1.Clear()
         End If
     End Sub
     Private Sub TextBoxX1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX1.KeyDown

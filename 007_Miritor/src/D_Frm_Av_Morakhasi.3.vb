@@ -107,7 +107,7 @@ Partial Public Class D_Frm_Av_Morakhasi
             Exit Sub
         End Try
 
-        tbl_jam_bime = objDbfunctions.FunQry("SELECT sale_ejra, mahe_ejra,geyre_faal, sagfe_m_rooz, sagfe_m_saat, sagfe_m_dagige, zakhire_m_rooz, zakhire_m_saat, zakhire_m_dagige, code_khososiat from p_av_morakhasi_khososiat where code_morakhasi='" & Val(TextboxX_fensaroAll1.Text) & "' ORDER BY code_khososiat ", ClsFunction.DataType.DataTable)
+        tbl_jam_bime = objDbfunctions.FunQry("SELECT sale_ejra, mahe_ejra,geyre_faal, sagfe_m_rooz, sagfe_m_saat, sagfe_m_dagige, zakhire_m_rooz, zakhire_m_saat, zakhire_m_dagige, code_khososiat from p_av_morakhasi_khososiat where code_morakhasi='" & Val(TextboxX_chekadAll1.Text) & "' ORDER BY code_khososiat ", ClsFunction.DataType.DataTable)
         Me.DataGridView2.AutoGenerateColumns = False
         DataGridView2.DataSource = tbl_jam_bime
         Me.DataGridView2.Columns(0).DataPropertyName = "sale_ejra"
@@ -141,8 +141,8 @@ Partial Public Class D_Frm_Av_Morakhasi
     Private Sub reset_morakhasi()
         ' Setting a space before Clear makes the box change twice, so its change event fires even
         ' when it was already empty.
-        TextboxX_fensaroAll1.Text = " "
-        TextboxX_fensaroAll1.Clear()
+        TextboxX_chekadAll1.Text = " "
+        TextboxX_chekadAll1.Clear()
         ComboBox3.SelectedItem = Nothing
         TextBox3.Clear()
         dg_show_morakhasi()
@@ -187,7 +187,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
         ' A disabled save button means there is nothing new to save.
         If saveToolStripButton.Enabled = False Then Exit Function
-        If Trim(TextBoxX1.Text) = "" And Trim(TextboxX_fensaroAll1.Text) = "" Then
+        If Trim(TextBoxX1.Text) = "" And Trim(TextboxX_chekadAll1.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا نام مرخصی را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
             TextBoxX1.Focus()
@@ -195,9 +195,9 @@ Partial Public Class D_Frm_Av_Morakhasi
         End If
         ' When only the code is known, the name is read back from the table so the checks below
         ' have a name to compare. A failed lookup leaves the box empty.
-        If Trim(TextBoxX1.Text) = "" And Trim(TextboxX_fensaroAll1.Text) <> "" Then
+        If Trim(TextBoxX1.Text) = "" And Trim(TextboxX_chekadAll1.Text) <> "" Then
             Try
-                TextBoxX1.Text = Trim(objDbfunctions.FunQry("SELECT  name_karkard FROM p_av_moarefi_morakhasi where code_morakhasi =" & Val(TextboxX_fensaroAll1.Text) & "", ClsFunction.DataType.String).ToString)
+                TextBoxX1.Text = Trim(objDbfunctions.FunQry("SELECT  name_karkard FROM p_av_moarefi_morakhasi where code_morakhasi =" & Val(TextboxX_chekadAll1.Text) & "", ClsFunction.DataType.String).ToString)
             Catch ex As Exception
 
             End Try
@@ -207,7 +207,7 @@ Partial Public Class D_Frm_Av_Morakhasi
         ' The work-item check only runs while the code box is enabled. Mid takes characters 1–4 as
         ' the year and 6–7 as the month, so the converted date must keep a yyyy/mm/dd layout. For
         ' example, "…/05/…" gives month 5.
-        If TextboxX_fensaroAll1.Enabled = True Then
+        If TextboxX_chekadAll1.Enabled = True Then
             dt = objDbfunctions.Exec_SP(2, "karkard_Ev_Etelaate_Mahane" _
             , "@sal_rooz", Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 1, 4) _
             , "@mah_rooz", CInt(Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 6, 2)) _
@@ -240,11 +240,11 @@ Partial Public Class D_Frm_Av_Morakhasi
 
         ' A new entry must not share its name with any leave in this category. An edited entry is
         ' compared only against other codes, so keeping its own name passes.
-        If Trim(TextboxX_fensaroAll1.Text) = "" Then
+        If Trim(TextboxX_chekadAll1.Text) = "" Then
 
             dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' ", ClsFunction.DataType.DataTable)
         Else
-            dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' and code_morakhasi<> '" & Val(TextboxX_fensaroAll1.Text) & "'", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' and code_morakhasi<> '" & Val(TextboxX_chekadAll1.Text) & "'", ClsFunction.DataType.DataTable)
         End If
 
         If dt.Rows.Count > 0 Then
@@ -257,18 +257,18 @@ Partial Public Class D_Frm_Av_Morakhasi
 
             ' The duplicate query runs again after the confirmation dialog, so a row another user
             ' added while the dialog was open is still caught.
-            If Trim(TextboxX_fensaroAll1.Text) = "" Then
+            If Trim(TextboxX_chekadAll1.Text) = "" Then
                 dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' ", ClsFunction.DataType.DataTable)
             Else
-                dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' and code_morakhasi<> '" & Val(TextboxX_fensaroAll1.Text) & "'", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT name_karkard FROM p_av_moarefi_morakhasi where name_karkard =N'" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and code_estekhdam='" & code_estekhdam & "' and code_morakhasi<> '" & Val(TextboxX_chekadAll1.Text) & "'", ClsFunction.DataType.DataTable)
             End If
 
             If dt.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBoxX1.Focus()
             Else
-                code_morakhasi_in = Val(TextboxX_fensaroAll1.Text)
-                dt = objDbfunctions.FunQry("SELECT code_morakhasi FROM p_av_moarefi_morakhasi where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "'", ClsFunction.DataType.DataTable)
+                code_morakhasi_in = Val(TextboxX_chekadAll1.Text)
+                dt = objDbfunctions.FunQry("SELECT code_morakhasi FROM p_av_moarefi_morakhasi where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "'", ClsFunction.DataType.DataTable)
 
                 Dim cmd As New SqlClient.SqlCommand
 
@@ -281,7 +281,7 @@ Partial Public Class D_Frm_Av_Morakhasi
                     ' assignment depends on the empty box. The insert below runs whenever no row
                     ' with this code exists, including when the user typed a code that is not in
                     ' the table.
-                    If Trim(TextboxX_fensaroAll1.Text) = "" Then _
+                    If Trim(TextboxX_chekadAll1.Text) = "" Then _
                     code_morakhasi_in = max_code_morakhasi()
                     cmd.CommandText = "insert into p_av_moarefi_morakhasi(code_morakhasi, name_karkard, code_makhfi_karkard, code_estekhdam, noe_morakhasi, megyas, sabt, flag)values(@code_morakhasi, @name_karkard, @code_makhfi_karkard, @code_estekhdam, @noe_morakhasi, @megyas, @sabt, @flag)"
 
@@ -290,7 +290,7 @@ Partial Public Class D_Frm_Av_Morakhasi
                     cmd.Parameters.AddWithValue("@code_morakhasi", code_morakhasi_in)
 
                 Else
-                    cmd.CommandText = " update p_av_moarefi_morakhasi set name_karkard=@name_karkard, code_makhfi_karkard=@code_makhfi_karkard, code_estekhdam=@code_estekhdam, noe_morakhasi=@noe_morakhasi, megyas=@megyas, sabt=@sabt, flag=@flag where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "'"
+                    cmd.CommandText = " update p_av_moarefi_morakhasi set name_karkard=@name_karkard, code_makhfi_karkard=@code_makhfi_karkard, code_estekhdam=@code_estekhdam, noe_morakhasi=@noe_morakhasi, megyas=@megyas, sabt=@sabt, flag=@flag where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "'"
 
                 End If
                 cmd.Parameters.AddWithValue("@name_karkard", Trim(TextBoxX1.Text))
@@ -317,7 +317,7 @@ Partial Public Class D_Frm_Av_Morakhasi
                 ' Disabling the button makes the guard at the top stop repeat saves. Writing the
                 ' code back means a later save is treated as an update of this row.
                 saveToolStripButton.Enabled = False
-                TextboxX_fensaroAll1.Text = code_morakhasi_in
+                TextboxX_chekadAll1.Text = code_morakhasi_in
                 Me.TabControl2.SelectedTab = TabItem4
                 sabt_morakhasi = True
 

@@ -7,7 +7,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
     ''' <summary>
     ''' Validates and saves one leave rule (year, month, cap, reserve, fixed balance and options)
-    ''' for the leave type in TextboxX_fensaroAll1. The first failed check shows its message, moves
+    ''' for the leave type in TextboxX_chekadAll1. The first failed check shows its message, moves
     ''' focus to the field and returns without writing.
     ''' </summary>
     Private Sub sabt_khososiat()
@@ -24,7 +24,7 @@ Partial Public Class D_Frm_Av_Morakhasi
             ' When an existing rule is being edited and the year box is blank, the stored year is
             ' reloaded first so the checks below compare against a real year.
             If code_khososiat.Text <> "" And Trim(sale_ejra.Text) = "" Then
-                sale_ejra.Text = Trim(objDbfunctions.FunQry("select sale_ejra FROM p_av_morakhasi_khososiat where code_khososiat='" & Val(code_khososiat.Text) & "' and code_morakhasi = '" & Val(TextboxX_fensaroAll1.Text) & "' ", ClsFunction.DataType.String).ToString)
+                sale_ejra.Text = Trim(objDbfunctions.FunQry("select sale_ejra FROM p_av_morakhasi_khososiat where code_khososiat='" & Val(code_khososiat.Text) & "' and code_morakhasi = '" & Val(TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.String).ToString)
             End If
 
             dt = New DataTable
@@ -55,7 +55,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
 
             'بدست آوردن تاریخ اجرای کارکرد مرخصی
-            dt1 = objDbfunctions.FunQry("select sale_ejra_karkard,mahe_ejra_karkard from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(TextboxX_fensaroAll1.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQry("select sale_ejra_karkard,mahe_ejra_karkard from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.DataTable)
             If dt1.Rows.Count > 0 Then
                 ' The same year-then-month rule as the system start check, against the leave
                 ' type's own work-calendar start date. With no row, this check is skipped.
@@ -68,9 +68,9 @@ Partial Public Class D_Frm_Av_Morakhasi
 
             'چک کردن اینکه نباید تاریخ اجرای دو خصوصیت با هم یکی باشد
             If Trim(code_khososiat.Text) = "" Then
-                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.DataTable)
             Else
-                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and  code_khososiat <> '" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' and  code_khososiat <> '" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
             End If
             If dt.Rows.Count > 0 Then
                 ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -82,9 +82,9 @@ Partial Public Class D_Frm_Av_Morakhasi
             If Val(code_khososiat.Text) < 1 Then
                 ' A new rule must not start before the latest saved rule. When editing, only rules
                 ' with a smaller code count, so later rules do not block changes to earlier ones.
-                dt = objDbfunctions.FunQry("SELECT  top 1 sale_ejra, mahe_ejra  FROM  p_av_morakhasi_khososiat where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' order by sale_ejra desc, mahe_ejra desc", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT  top 1 sale_ejra, mahe_ejra  FROM  p_av_morakhasi_khososiat where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' order by sale_ejra desc, mahe_ejra desc", ClsFunction.DataType.DataTable)
             Else
-                dt = objDbfunctions.FunQry("SELECT  top 1 sale_ejra, mahe_ejra  FROM  p_av_morakhasi_khososiat where  code_khososiat<'" & Val(code_khososiat.Text) & "' and code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' order  by sale_ejra desc, mahe_ejra desc", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT  top 1 sale_ejra, mahe_ejra  FROM  p_av_morakhasi_khososiat where  code_khososiat<'" & Val(code_khososiat.Text) & "' and code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' order  by sale_ejra desc, mahe_ejra desc", ClsFunction.DataType.DataTable)
             End If
             If dt.Rows.Count > 0 Then
                 If Val(dt.Rows(0).Item(0).ToString) > Val(sale_ejra.Text) Or Val(dt.Rows(0).Item(0).ToString) = Val(sale_ejra.Text) And Val(dt.Rows(0).Item(1).ToString) > Val(mahe_ejra.SelectedIndex + 1) Then
@@ -254,9 +254,9 @@ Partial Public Class D_Frm_Av_Morakhasi
             ' The duplicate date check is repeated after the confirmation, so a rule saved with
             ' the same date while the dialog was open is still caught.
             If Trim(code_khososiat.Text) = "" Then
-                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.DataTable)
             Else
-                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and  code_khososiat <> '" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
+                dt = objDbfunctions.FunQry("SELECT sale_ejra FROM p_av_morakhasi_khososiat where mahe_ejra ='" & Val(mahe_ejra.SelectedIndex + 1) & "' and sale_ejra = '" & Val(sale_ejra.Text) & "' and code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' and  code_khososiat <> '" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
             End If
             If dt.Rows.Count > 0 Then
                 ShowMessage(1, "تاریخ اجرای فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -267,7 +267,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
             ' If a row exists for this code under this leave type, the rule is updated. If none
             ' exists, a new row is inserted.
-            dt = objDbfunctions.FunQry("SELECT mahe_ejra FROM p_av_morakhasi_khososiat where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and  code_khososiat = '" & Val(code_khososiat.Text) & "'", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT mahe_ejra FROM p_av_morakhasi_khososiat where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' and  code_khososiat = '" & Val(code_khososiat.Text) & "'", ClsFunction.DataType.DataTable)
 
             Dim cmd As New SqlCommand
             cmd.Connection = ClsFunction.setcon()
@@ -276,12 +276,12 @@ Partial Public Class D_Frm_Av_Morakhasi
                 cmd.CommandText = "insert into p_av_morakhasi_khososiat(" & "  code_morakhasi, code_khososiat, sale_ejra, mahe_ejra, sagfe_m_rooz, sagfe_m_saat, sagfe_m_dagige, moaser_bazkharid, estegrar, geyre_faal, adame_sodore_mojavez, ejaze_pish_estefade, morakhasi_bedune_hogug,  code_morakhasie_bedune_hogug,  zakhire_m_rooz, zakhire_m_saat, zakhire_m_dagige, mande_rooz, mande_saat, mande_dagige, entegale_kol, sharh, sabt,zakhire,mande_sabet)values( @code_morakhasi, @code_khososiat, @sale_ejra, @mahe_ejra, @sagfe_m_rooz, @sagfe_m_saat, @sagfe_m_dagige, @moaser_bazkharid, @estegrar, @geyre_faal, @adame_sodore_mojavez, @ejaze_pish_estefade, @morakhasi_bedune_hogug, @code_morakhasie_bedune_hogug,@zakhire_m_rooz, @zakhire_m_saat, @zakhire_m_dagige, @mande_rooz, @mande_saat, @mande_dagige, @entegale_kol, @sharh, @sabt,@zakhire,@mande_sabet)"
                 ' A new row gets its code from max_code_khososiat, not from the code box.
                 cmd.Parameters.AddWithValue("@code_khososiat", max_code_khososiat())
-                cmd.Parameters.AddWithValue("@code_morakhasi", Val(TextboxX_fensaroAll1.Text))
+                cmd.Parameters.AddWithValue("@code_morakhasi", Val(TextboxX_chekadAll1.Text))
 
             Else
                 ' The leave type and rule code are used only in the where clause and are never
                 ' changed by an update.
-                cmd.CommandText = " update p_av_morakhasi_khososiat set " & "sale_ejra=@sale_ejra, mahe_ejra=@mahe_ejra, sagfe_m_rooz=@sagfe_m_rooz, sagfe_m_saat=@sagfe_m_saat, sagfe_m_dagige=@sagfe_m_dagige, moaser_bazkharid=@moaser_bazkharid, estegrar=@estegrar, geyre_faal=@geyre_faal, adame_sodore_mojavez=@adame_sodore_mojavez, ejaze_pish_estefade=@ejaze_pish_estefade, morakhasi_bedune_hogug=@morakhasi_bedune_hogug,code_morakhasie_bedune_hogug=@code_morakhasie_bedune_hogug,  zakhire_m_rooz=@zakhire_m_rooz, zakhire_m_saat=@zakhire_m_saat, zakhire_m_dagige=@zakhire_m_dagige, mande_rooz=@mande_rooz, mande_saat=@mande_saat, mande_dagige=@mande_dagige, entegale_kol=@entegale_kol, sharh=@sharh, sabt=@sabt,zakhire=@zakhire,mande_sabet=@mande_sabet " & "where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and  code_khososiat = '" & Val(code_khososiat.Text) & "' "
+                cmd.CommandText = " update p_av_morakhasi_khososiat set " & "sale_ejra=@sale_ejra, mahe_ejra=@mahe_ejra, sagfe_m_rooz=@sagfe_m_rooz, sagfe_m_saat=@sagfe_m_saat, sagfe_m_dagige=@sagfe_m_dagige, moaser_bazkharid=@moaser_bazkharid, estegrar=@estegrar, geyre_faal=@geyre_faal, adame_sodore_mojavez=@adame_sodore_mojavez, ejaze_pish_estefade=@ejaze_pish_estefade, morakhasi_bedune_hogug=@morakhasi_bedune_hogug,code_morakhasie_bedune_hogug=@code_morakhasie_bedune_hogug,  zakhire_m_rooz=@zakhire_m_rooz, zakhire_m_saat=@zakhire_m_saat, zakhire_m_dagige=@zakhire_m_dagige, mande_rooz=@mande_rooz, mande_saat=@mande_saat, mande_dagige=@mande_dagige, entegale_kol=@entegale_kol, sharh=@sharh, sabt=@sabt,zakhire=@zakhire,mande_sabet=@mande_sabet " & "where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' and  code_khososiat = '" & Val(code_khososiat.Text) & "' "
             End If
 
 

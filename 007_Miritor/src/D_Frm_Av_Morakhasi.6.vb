@@ -2,7 +2,7 @@ Partial Public Class D_Frm_Av_Morakhasi
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads the rule for the pair (leave code in TextboxX_fensaroAll1, code_khososiat) into every
+    ''' Loads the rule for the pair (leave code in TextboxX_chekadAll1, code_khososiat) into every
     ''' field. Both keys pass through Val, so blank or non-numeric text is queried as 0. When no row
     ''' matches, every field returns to its default instead of keeping the previous rule's values.
     ''' </summary>
@@ -10,7 +10,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
 
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry("SELECT * FROM p_morakhasi_khososiat_show where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and code_khososiat ='" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT * FROM p_morakhasi_khososiat_show where code_morakhasi ='" & Val(TextboxX_chekadAll1.Text) & "' and code_khososiat ='" & Val(code_khososiat.Text) & "' ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             sale_ejra.Text = Trim(dt.Rows(0).Item("sale_ejra").ToString)
             ' The month is stored 1-based and the combo index is 0-based, so a stored 3 selects
@@ -133,7 +133,7 @@ Partial Public Class D_Frm_Av_Morakhasi
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         ' While a leave is loaded and TextBoxX1 is enabled, the list is not refiltered. s1 holds
         ' the WHERE clause and must be set before dg_show_morakhasi runs.
-        If TextboxX_fensaroAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
+        If TextboxX_chekadAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
         If Trim(ComboBox3.Text) <> "" Then
             ' Doubling quotes keeps the typed text inside the N'...' literal. The N prefix keeps
             ' Persian text as Unicode.
@@ -143,7 +143,7 @@ Partial Public Class D_Frm_Av_Morakhasi
         End If
         dg_show_morakhasi()
         ' After the list is refreshed, the loaded leave code is cleared.
-        TextboxX_fensaroAll1.Clear()
+        TextboxX_chekadAll1.Clear()
     End Sub
     Private Sub TextBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.Enter
         ' Entering either search box clears the other one, so only one filter is active at a time.
@@ -151,14 +151,14 @@ Partial Public Class D_Frm_Av_Morakhasi
         ComboBox3.SelectedItem = Nothing
     End Sub
     Private Sub Textbox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
-        If TextboxX_fensaroAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
+        If TextboxX_chekadAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
         If Trim(TextBox3.Text) <> "" Then
             s1 = " where  " & ClsFunction.toPersianSQL(" name_karkard like N'%" + Replace(Trim(TextBox3.Text), "'", "''") + "%' ")
         Else
             s1 = ""
         End If
         dg_show_morakhasi()
-        TextboxX_fensaroAll1.Clear()
+        TextboxX_chekadAll1.Clear()
     End Sub
     Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then

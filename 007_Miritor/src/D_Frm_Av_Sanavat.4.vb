@@ -69,13 +69,13 @@ Partial Public Class D_Frm_Av_Sanavat
                 ' queries by TextBoxX9.
                 TextBoxX9.Text = Trim(TextBoxX6.Text)
                 Try
-                    TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                    TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                 Catch ex As Exception
                 End Try
             Case "TabItem4"
-                ' A disabled TextboxX_fensaroAll1 marks an unsaved attribute entry. Selection is
+                ' A disabled TextboxX_chekadAll1 marks an unsaved attribute entry. Selection is
                 ' ignored then, and FormClosing refuses to close.
-                If TextboxX_fensaroAll1.Enabled = False Then Exit Sub
+                If TextboxX_chekadAll1.Enabled = False Then Exit Sub
                 Try
                     ' Cell 6 carries code_makhfi, the attribute row key. Val turns a blank or
                     ' non-numeric cell into 0.
@@ -88,7 +88,7 @@ Partial Public Class D_Frm_Av_Sanavat
                 Catch ex As Exception
                 End Try
                 Try
-                    TextboxX_fensaroAll1.Text = Trim(DataGridView4.CurrentRow.Cells(6).Value.ToString)
+                    TextboxX_chekadAll1.Text = Trim(DataGridView4.CurrentRow.Cells(6).Value.ToString)
                     DataGridView4.CurrentRow.Selected = True
                 Catch ex As Exception
                 End Try
@@ -218,7 +218,7 @@ Partial Public Class D_Frm_Av_Sanavat
             ' No employment row is left selected after a reload, so the shown type name is cleared
             ' as well.
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
         End Try
     End Sub
@@ -266,7 +266,7 @@ Partial Public Class D_Frm_Av_Sanavat
         Try
             DataGridView3.Rows(0).Selected = True
             Me.ActiveControl = DataGridView3
-            TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+            TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
         Catch ex As Exception
         End Try
     End Sub
@@ -320,7 +320,7 @@ Partial Public Class D_Frm_Av_Sanavat
                     End If
                 End If
             Case "TabItem4"
-                If TextboxX_fensaroAll1.Enabled = False Then
+                If TextboxX_chekadAll1.Enabled = False Then
                     Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     e.Cancel = True
                     Exit Sub

@@ -11,10 +11,10 @@ Partial Public Class D_Frm_Av_Sanavat
     ''' </summary>
     Private Sub set_sabt_khososiat()
         ' Needs a current row in DataGridView3, because its first cell supplies code_estekhdam.
-        dt = objDbfunctions.FunQry("SELECT sabt FROM p_av_Sanavat_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_Sanavat = N'" & Replace([Trim](TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sabt FROM p_av_Sanavat_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_Sanavat = N'" & Replace([Trim](TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             If dt.Rows(0).Item(0) = True Then
-                TextboxX_fensaroAll1.Enabled = True
+                TextboxX_chekadAll1.Enabled = True
                 TextBoxX10.Enabled = False
                 ComboBox6.Enabled = False
                 ComboBox2.Enabled = False
@@ -42,7 +42,7 @@ Partial Public Class D_Frm_Av_Sanavat
                 End If
                 NewToolStripButton.Enabled = True
             Else
-                TextboxX_fensaroAll1.Enabled = False
+                TextboxX_chekadAll1.Enabled = False
                 SaveToolStripButton.Enabled = True
                 deleteToolStripButton.Enabled = True
                 EditToolStripButton.Enabled = False
@@ -57,7 +57,7 @@ Partial Public Class D_Frm_Av_Sanavat
                 CheckBoxX4.Enabled = True
             End If
         Else
-            TextboxX_fensaroAll1.Enabled = True
+            TextboxX_chekadAll1.Enabled = True
             SaveToolStripButton.Enabled = True
             deleteToolStripButton.Enabled = False
             EditToolStripButton.Enabled = False
@@ -81,9 +81,9 @@ Partial Public Class D_Frm_Av_Sanavat
         DataGridView1.HorizontalScrollingOffset = DataGridView4.HorizontalScrollingOffset
     End Sub
 
-    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll1.TextChanged
+    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll1.TextChanged
         Dim dt As New DataTable
-        dt = objDbfunctions.FunQry("SELECT sale_sodor,mahe_sodor,zakhire_har_sal,roozhaye_sal,tasire_kabise,geyre_faal from p_av_Sanavat_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_Sanavat = N'" & Replace([Trim](TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT sale_sodor,mahe_sodor,zakhire_har_sal,roozhaye_sal,tasire_kabise,geyre_faal from p_av_Sanavat_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_Sanavat = N'" & Replace([Trim](TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             TextBoxX10.Text = [Trim](dt.Rows(0).Item(0).ToString)
             ' This is the inverse of the SelectedIndex + 1 mapping: a stored month of 7 selects
@@ -108,8 +108,8 @@ Partial Public Class D_Frm_Av_Sanavat
         ' and ComboBox6 with the stored maximum.
         set_sabt_khososiat()
         ' Zero, negative or non-numeric codes are removed from the box.
-        If Val(TextboxX_fensaroAll1.Text) < 1 Then
-            TextboxX_fensaroAll1.Clear()
+        If Val(TextboxX_chekadAll1.Text) < 1 Then
+            TextboxX_chekadAll1.Clear()
         Else
 
         End If

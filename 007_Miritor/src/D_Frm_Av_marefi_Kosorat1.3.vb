@@ -43,7 +43,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         ' the reset still completes.
         Try
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
 
         End Try

@@ -23,9 +23,9 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         ' and the delete then continues without this check.
         Try
             cmd = "p_av_kosorat_khososiat"
-            ' The key is TextBoxX7, grid cell 0 and TextboxX_fensaroAll1 joined by "~", for
+            ' The key is TextBoxX7, grid cell 0 and TextboxX_chekadAll1 joined by "~", for
             ' example "A~B~C".
-            If MyRecord.Edit_Enable(cmd, Trim(TextBoxX7.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_fensaroAll1.Text), True) = False Then
+            If MyRecord.Edit_Enable(cmd, Trim(TextBoxX7.Text) & "~" & Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "~" & Trim(TextboxX_chekadAll1.Text), True) = False Then
                 Exit Sub
             End If
         Catch ex As Exception

@@ -59,7 +59,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                     Catch ex As Exception
 
                     End Try
-                    TextboxX_fensaroAll2.Clear()
+                    TextboxX_chekadAll2.Clear()
                     set_sabt_kosorat()
 
                 End If
@@ -77,14 +77,14 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                     End If
                     TextBoxX7.Text = Trim(TextBoxX5.Text)
                     Try
-                        TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                        TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     Catch ex As Exception
 
                     End Try
                 End If
             Case "TabItem3"
                 ' The attributes tab reacts only while its code field is enabled.
-                If TextboxX_fensaroAll1.Enabled = False Then
+                If TextboxX_chekadAll1.Enabled = False Then
                     Exit Sub
                 End If
                 ' A missing current row or a short row throws here and is ignored, leaving the
@@ -96,7 +96,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                         reset_khososiat()
                         Exit Sub
                     End If
-                    TextboxX_fensaroAll1.Text = Trim(DataGridView4.CurrentRow.Cells(10).Value.ToString)
+                    TextboxX_chekadAll1.Text = Trim(DataGridView4.CurrentRow.Cells(10).Value.ToString)
                     DataGridView4.CurrentRow.Selected = True
                 Catch ex As Exception
                 End Try

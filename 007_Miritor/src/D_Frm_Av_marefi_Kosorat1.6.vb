@@ -84,7 +84,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         DataGridView3.Columns(6).DataPropertyName = "name_k"
         Try
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
 
         End Try
@@ -125,7 +125,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         Try
             DataGridView3.Rows(0).Selected = True
             Me.ActiveControl = DataGridView3
-            TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+            TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
 
         Catch ex As Exception
 
@@ -184,7 +184,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             End If
 
         ElseIf s = "TabItem3" Then
-            If TextboxX_fensaroAll1.Enabled = False Then
+            If TextboxX_chekadAll1.Enabled = False Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 e.Cancel = True
                 Exit Sub

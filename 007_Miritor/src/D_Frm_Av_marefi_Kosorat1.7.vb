@@ -131,13 +131,13 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         ' from writing the flag or resetting the tabs.
         If Not Me.Visible Then Exit Sub
         ' With nothing picked (blank TextBox2.Tag), only the first tab can be opened. The third
-        ' tab also needs a selected employment row with a name in TextboxX_fensaroAll2. Setting
+        ' tab also needs a selected employment row with a name in TextboxX_chekadAll2. Setting
         ' allow_tabChenge skips both checks.
         If allow_tabChenge = False And TabControl2.SelectedTab.Name <> "TabItem1" And TabControl2.SelectedTab.Name <> Nothing And Trim(TextBox2.Tag) = "" Then
             TabControl2.SelectedTab = TabItem1
             Pmsgbox.ShowMessage(1, "لطفا کسورات را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
-        ElseIf allow_tabChenge = False And TabControl2.SelectedTab.Name = "TabItem3" And (DataGridView3.SelectedRows.Count = 0 Or Trim(TextboxX_fensaroAll2.Text) = "") Then
+        ElseIf allow_tabChenge = False And TabControl2.SelectedTab.Name = "TabItem3" And (DataGridView3.SelectedRows.Count = 0 Or Trim(TextboxX_chekadAll2.Text) = "") Then
             TabControl2.SelectedTab = TabItem2
             Pmsgbox.ShowMessage(1, "لطفا نوع استخدام را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -215,16 +215,16 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ' The employment name is copied only when the current row is actually selected.
                 Try
                     If DataGridView3.CurrentRow.Selected Then
-                        TextboxX_fensaroAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                        TextboxX_chekadAll2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     End If
                     TextBoxX7.Text = Trim(TextBoxX5.Text)
                 Catch ex As OverflowException
                 Catch ex As Exception
-                    TextboxX_fensaroAll2.Clear()
+                    TextboxX_chekadAll2.Clear()
                 End Try
             Case "TabItem3"
-                ' A disabled TextboxX_fensaroAll1 counts as unsaved work on the third tab.
-                If Not TextboxX_fensaroAll1.Enabled Then
+                ' A disabled TextboxX_chekadAll1 counts as unsaved work on the third tab.
+                If Not TextboxX_chekadAll1.Enabled Then
                     Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     e.Cancel = True
                 Else
@@ -304,7 +304,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             ' After a sort, the old selection no longer matches its row, so the employment name is
             ' cleared.
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
         End Try
     End Sub

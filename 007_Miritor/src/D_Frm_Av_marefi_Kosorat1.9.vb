@@ -14,8 +14,8 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         sabt_khososiat_erore = False
         ' When editing a stored record with an empty issue year, the year is loaded from that
         ' record first. Without this, the four-digit year check below would reject it.
-        If TextboxX_fensaroAll1.Text <> "" And Trim(TextBoxX1.Text) = "" Then
-            TextBoxX1.Text = Trim(objDbfunctions.FunQry("select sale_sodor FROM p_av_kosorat_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.string).ToString)
+        If TextboxX_chekadAll1.Text <> "" And Trim(TextBoxX1.Text) = "" Then
+            TextBoxX1.Text = Trim(objDbfunctions.FunQry("select sale_sodor FROM p_av_kosorat_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.string).ToString)
         End If
         Dim dttable1 As New DataTable
         If Trim(TextBoxX7.Text) = "" Then
@@ -43,14 +43,14 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             Pmsgbox.ShowMessage(1, "تاریخ اجرا نمی تواند کوچکتر از تاریخ راه اندازی سیستم باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBoxX11.Focus()
 
-        ElseIf (Val(TextboxX_fensaroAll3.Text) < 1000 And Combobox_fensaro1.SelectedItem <> Nothing) Or (Val(TextboxX_fensaroAll3.Text) > 1000 And Combobox_fensaro1.SelectedItem = Nothing) Or Len(Trim(TextboxX_fensaroAll3.Text)) > 0 And Val(Trim(TextboxX_fensaroAll3.Text)) < 1000 Then
+        ElseIf (Val(TextboxX_chekadAll3.Text) < 1000 And Combobox_fensaro1.SelectedItem <> Nothing) Or (Val(TextboxX_chekadAll3.Text) > 1000 And Combobox_fensaro1.SelectedItem = Nothing) Or Len(Trim(TextboxX_chekadAll3.Text)) > 0 And Val(Trim(TextboxX_chekadAll3.Text)) < 1000 Then
             Pmsgbox.ShowMessage(1, "لطفا سال و ماه اعتبار را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
         Else
-            If Val(TextboxX_fensaroAll3.Text) > 1000 Then
+            If Val(TextboxX_chekadAll3.Text) > 1000 Then
                 ' Validity must not fall before execution. Months are compared only when the years
                 ' are equal, e.g. execution 1402 month 5 with validity 1402 month 3 is rejected.
-                If Val(TextBoxX11.Text) > Val(TextboxX_fensaroAll3.Text) Or Val(TextboxX_fensaroAll3.Text) = Val(TextBoxX11.Text) And (Val(ComboBox7.SelectedIndex + 1) > Val(Combobox_fensaro1.SelectedIndex + 1)) Then
+                If Val(TextBoxX11.Text) > Val(TextboxX_chekadAll3.Text) Or Val(TextboxX_chekadAll3.Text) = Val(TextBoxX11.Text) And (Val(ComboBox7.SelectedIndex + 1) > Val(Combobox_fensaro1.SelectedIndex + 1)) Then
                     Pmsgbox.ShowMessage(1, "تاریخ اعتبار نمی تواند از تاریخ اجرا کوچکتر باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX11.Focus()
                     Exit Function
@@ -73,20 +73,20 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ' monthly record marked sabt='1' or any computed salary row exists after the
                 ' validity year and month. The second SELECT fills its columns with magdar and '0'
                 ' only so the UNION lines up. Only the row count is read.
-                If Not TextboxX_fensaroAll3.Text.Trim = "" And TextBoxX1.Enabled = False Then
+                If Not TextboxX_chekadAll3.Text.Trim = "" And TextBoxX1.Enabled = False Then
 
                     Dim dt As New DataTable
                     dt = objDbfunctions.FunQry(" SELECT sal_jari,mah_jari" & _
          " FROM p_Ev_Etelaate_Mahane where sabt='1' " & _
          " and  " & _
-         "((sal_jari>'" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))" & _
+         "((sal_jari>'" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))" & _
          "    and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & _
         "    union " & _
         " SELECT  magdar,'0' as a " & _
           " from p_M_Mohasebe_Hogog " & _
          " where " & _
           " " & _
-        "  ((sal_jari>'" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))" & _
+        "  ((sal_jari>'" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))" & _
         "   and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
 
                     If dt.Rows.Count > 0 Then
@@ -99,11 +99,11 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ' Rejects a second record for the same issue year and month of this deduction.
                 ' When editing, the record's own code_makhfi is excluded so it does not match
                 ' itself.
-                If Trim(TextboxX_fensaroAll1.Text) = "" Then
+                If Trim(TextboxX_chekadAll1.Text) = "" Then
 
                     dttable1 = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_kosorat_khososiat where mahe_sodor ='" & Val(ComboBox1.SelectedIndex + 1) & "' and sale_sodor = '" & Val(TextBoxX1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
                 Else
-                    dttable1 = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_kosorat_khososiat where mahe_sodor ='" & Val(ComboBox1.SelectedIndex + 1) & "' and sale_sodor = '" & Val(TextBoxX1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and  code_makhfi <> '" & Val(TextboxX_fensaroAll1.Text) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
+                    dttable1 = objDbfunctions.FunQry("SELECT sale_sodor FROM p_av_kosorat_khososiat where mahe_sodor ='" & Val(ComboBox1.SelectedIndex + 1) & "' and sale_sodor = '" & Val(TextBoxX1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and  code_makhfi <> '" & Val(TextboxX_chekadAll1.Text) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
                 End If
 
                 If dttable1.Rows.Count > 0 Then
@@ -115,14 +115,14 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ' Finds the latest issue year and month for this deduction and employee, ordered
                 ' year first, then month. A new record (code 0 or empty) is compared against all
                 ' rows. An edited record is compared only against rows with a lower code_makhfi.
-                If Val(TextboxX_fensaroAll1.Text) < 1 Then
+                If Val(TextboxX_chekadAll1.Text) < 1 Then
                     dttable1 = objDbfunctions.FunQry("SELECT  top 1 sale_sodor, mahe_sodor " & _
             " FROM  p_av_kosorat_khososiat" & _
             " where name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   order by sale_sodor desc, mahe_sodor desc", ClsFunction.DataType.DataTable)
                 Else
                     dttable1 = objDbfunctions.FunQry("SELECT  top 1 sale_sodor, mahe_sodor " & _
              " FROM  p_av_kosorat_khososiat" & _
-             " where  code_makhfi<'" & Val(TextboxX_fensaroAll1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   order by sale_sodor desc, mahe_sodor desc", ClsFunction.DataType.DataTable)
+             " where  code_makhfi<'" & Val(TextboxX_chekadAll1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   order by sale_sodor desc, mahe_sodor desc", ClsFunction.DataType.DataTable)
 
                 End If
 
@@ -141,11 +141,11 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 End If
 
                 If ComboBox6.SelectedIndex = 1 Then
-                    dttable1 = objDbfunctions.FunQry("select code_khososiat from p_avkosorat_mohasebat where code_khososiat='" & Val(TextboxX_fensaroAll1.Text) & "' and code_estekhdam='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and name_kosorat=N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+                    dttable1 = objDbfunctions.FunQry("select code_khososiat from p_avkosorat_mohasebat where code_khososiat='" & Val(TextboxX_chekadAll1.Text) & "' and code_estekhdam='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and name_kosorat=N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
                     ' With the second ComboBox6 item selected, a record without a code_makhfi is
                     ' always rejected. Its calculations must already be stored under that code.
-                    If Trim(TextboxX_fensaroAll1.Text) = "" Or dttable1.Rows.Count < 1 Then
+                    If Trim(TextboxX_chekadAll1.Text) = "" Or dttable1.Rows.Count < 1 Then
                         Pmsgbox.ShowMessage(1, "لطفا محاسبات را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         ButtonX1.Focus()
 

@@ -122,12 +122,12 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 #End Region
     '-------------------------------
 #Region "Codes Of Tab1 [تعهدات استخدامی]"
-    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll1.TextChanged
+    Private Sub TextboxX_fensaroAll1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll1.TextChanged
         Dim dt_khususi As New DataTable
         ' Loads the saved properties of one obligation, keyed by its code, its name, the company
         ' codes and the employment type of the current DataGridView3 row. Single quotes in the
         ' name are doubled so the SQL literal stays closed.
-        dt_khususi = objDbfunctions.FunQry("SELECT sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, maliat, anbashtgar, entegal, estegrar, geyre_faal,sal_etabar,mah_etabar, moavage_sale_jari, moavage_na_pazir  from p_av_taahodat_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_taahodat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
+        dt_khususi = objDbfunctions.FunQry("SELECT sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, maliat, anbashtgar, entegal, estegrar, geyre_faal,sal_etabar,mah_etabar, moavage_sale_jari, moavage_na_pazir  from p_av_taahodat_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_taahodat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
         If dt_khususi.Rows.Count > 0 Then
             Me.TextBoxX1.Text = Trim(dt_khususi.Rows(0).Item(0).ToString)
             ' Months are stored from 1 and combo indexes start at 0. A stored 3 selects index 2,
@@ -146,7 +146,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             Me.CheckBoxX4.Checked = dt_khususi.Rows(0).Item(9)
             Me.CheckBoxX11.Checked = dt_khususi.Rows(0).Item("moavage_sale_jari")
             Me.CheckBoxX6.Checked = dt_khususi.Rows(0).Item("moavage_na_pazir")
-            Me.TextboxX_fensaroAll3.Text = Trim(dt_khususi.Rows(0).Item("sal_etabar").ToString)
+            Me.TextboxX_chekadAll3.Text = Trim(dt_khususi.Rows(0).Item("sal_etabar").ToString)
             If Val(dt_khususi.Rows(0).Item("mah_etabar").ToString) > 0 Then
                 Me.Combobox_fensaro1.SelectedIndex = Val(dt_khususi.Rows(0).Item("mah_etabar").ToString) - 1
             Else
@@ -168,7 +168,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             Me.CheckBoxX4.Checked = False
             Me.CheckBoxX11.Checked = False
             Me.CheckBoxX6.Checked = False
-            TextboxX_fensaroAll3.Clear()
+            TextboxX_chekadAll3.Clear()
             Me.Combobox_fensaro1.SelectedItem = Nothing
 
 
@@ -197,8 +197,8 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
         ' Zero, negative or non-numeric codes are dropped, because Val gives 0 for text that does
         ' not start with a number.
-        If Val(TextboxX_fensaroAll1.Text) < 1 Then
-            TextboxX_fensaroAll1.Clear()
+        If Val(TextboxX_chekadAll1.Text) < 1 Then
+            TextboxX_chekadAll1.Clear()
         Else
         End If
     End Sub
@@ -218,9 +218,9 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             End If
         End If
     End Sub
-    Private Sub TextboxX_fensaroAll3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll3.TextChanged
-        If Val(TextboxX_fensaroAll3.Text) < 1 Then
-            TextboxX_fensaroAll3.Clear()
+    Private Sub TextboxX_fensaroAll3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextboxX_chekadAll3.TextChanged
+        If Val(TextboxX_chekadAll3.Text) < 1 Then
+            TextboxX_chekadAll3.Clear()
         End If
     End Sub
 
@@ -266,7 +266,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Left Then
             e.Handled = True
             If Trim(ComboBox7.Text) <> "" Then
-                TextboxX_fensaroAll3.Focus()
+                TextboxX_chekadAll3.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا ماه اجرا را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ComboBox7.Focus()
@@ -275,19 +275,19 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         End If
     End Sub
 
-    Private Sub TextboxX_fensaroAll3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll3.KeyDown
+    Private Sub TextboxX_fensaroAll3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll3.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox7.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' The validity year is optional and may be empty. Otherwise it needs at least 4
             ' characters. Its TextChanged handler has already cleared values below 1.
-            If Len(Trim(TextboxX_fensaroAll3.Text)) >= 4 Or Len(Trim(TextboxX_fensaroAll3.Text)) = 0 Then
+            If Len(Trim(TextboxX_chekadAll3.Text)) >= 4 Or Len(Trim(TextboxX_chekadAll3.Text)) = 0 Then
 
                 Combobox_fensaro1.Focus()
             Else
                 Pmsgbox.ShowMessage(1, "لطفا سال اجرا را بصورت 4 رقمی وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll3.Focus()
+                TextboxX_chekadAll3.Focus()
                 Exit Sub
             End If
         End If
@@ -301,7 +301,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         End If
         If e.KeyCode = Keys.Right Then
             e.Handled = True
-            TextboxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Left Then
 

@@ -36,7 +36,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         dg_show_taahodat()
         Try
             DataGridView3.CurrentRow.Selected = False
-            TextboxX_fensaroAll2.Text = ""
+            TextboxX_chekadAll2.Text = ""
         Catch ex As Exception
 
         End Try

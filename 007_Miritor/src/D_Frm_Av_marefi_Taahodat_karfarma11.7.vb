@@ -23,7 +23,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
         ' When editing a stored record with a blank issue year, this reloads the stored year
         ' first, so the year checks below see a value. TextBoxX_fensaroAll1 and
-        ' TextboxX_fensaroAll1 are the same control, because VB names ignore case.
+        ' TextboxX_chekadAll1 are the same control, because VB names ignore case.
         If TextBoxX_fensaroAll1.Text <> "" And Trim(TextBoxX1.Text) = "" Then TextBoxX1.Text = Trim(objDbfunctions.FunQry("select sale_sodor FROM p_av_taahodat_khososiat where code_makhfi='" & Val(TextBoxX_fensaroAll1.Text) & "' and name_taahodat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.string).ToString)
 
         Dim dt1 As New DataTable
@@ -68,9 +68,9 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         End If
 
         ' 5_ آیا برای تاریخ های انتخابی قبل از آخرین تاریخ حقوق ثبت شده و خصوصیات مربوط به این تاریخ دیگر قابل ثبت و یا اصلاح نیست
-        If TextboxX_fensaroAll3.Text.Trim <> "" And TextBoxX1.Enabled = False Then
+        If TextboxX_chekadAll3.Text.Trim <> "" And TextBoxX1.Enabled = False Then
             Dim dt_6 As New DataTable
-            dt_6 = objDbfunctions.FunQry(" SELECT sal_jari,mah_jari FROM p_Ev_Etelaate_Mahane where sabt='1'  and ((sal_jari>'" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))    and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    union  SELECT  magdar,'0' as a  from p_M_Mohasebe_Hogog  where    ((sal_jari>'" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_fensaroAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))   and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+            dt_6 = objDbfunctions.FunQry(" SELECT sal_jari,mah_jari FROM p_Ev_Etelaate_Mahane where sabt='1'  and ((sal_jari>'" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))    and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    union  SELECT  magdar,'0' as a  from p_M_Mohasebe_Hogog  where    ((sal_jari>'" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' )or (sal_jari='" & TextboxX_chekadAll3.Text.Trim.Replace("'", "''") & "' and mah_jari>'" & Combobox_fensaro1.SelectedIndex + 1 & "'))   and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt_6.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "بعد از تاریخ اعتبار فوق حقوق ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
                 TextBoxX11.Focus()
@@ -146,20 +146,20 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         End If
         '12_ آیا تاریخ اعتبار 4 رقمی است
 
-        If (Val(TextboxX_fensaroAll3.Text) < 1000 And Combobox_fensaro1.SelectedItem <> Nothing) Or (Val(TextboxX_fensaroAll3.Text) > 1000 And Combobox_fensaro1.SelectedItem = Nothing) Or (Len(Trim(TextboxX_fensaroAll3.Text)) > 0 And Val(Trim(TextboxX_fensaroAll3.Text)) < 1000) Then
+        If (Val(TextboxX_chekadAll3.Text) < 1000 And Combobox_fensaro1.SelectedItem <> Nothing) Or (Val(TextboxX_chekadAll3.Text) > 1000 And Combobox_fensaro1.SelectedItem = Nothing) Or (Len(Trim(TextboxX_chekadAll3.Text)) > 0 And Val(Trim(TextboxX_chekadAll3.Text)) < 1000) Then
 
 
             Pmsgbox.ShowMessage(1, "لطفا سال و ماه اعتبار را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
-            TextboxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
             Exit Function
 
         End If
 
         '13_ آیا تاریخ اعتبار کوچکتر از تاریخ اجرا وارد شده است؟
 
-        If Val(TextboxX_fensaroAll3.Text) > 1000 Then
+        If Val(TextboxX_chekadAll3.Text) > 1000 Then
 
-            If Val(TextBoxX11.Text) > Val(TextboxX_fensaroAll3.Text) Or (Val(TextboxX_fensaroAll3.Text) = Val(TextBoxX11.Text) And Val(ComboBox7.SelectedIndex + 1) > Val(Combobox_fensaro1.SelectedIndex + 1)) Then
+            If Val(TextBoxX11.Text) > Val(TextboxX_chekadAll3.Text) Or (Val(TextboxX_chekadAll3.Text) = Val(TextBoxX11.Text) And Val(ComboBox7.SelectedIndex + 1) > Val(Combobox_fensaro1.SelectedIndex + 1)) Then
 
                 Pmsgbox.ShowMessage(1, "تاریخ اعتبار نمی تواند از تاریخ اجرا کوچکتر باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
                 TextBoxX11.Focus()
@@ -170,8 +170,8 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         '8_ آیا محاسبات برای پرسنل وارد شده
 
         If ComboBox6.SelectedIndex = 1 Then
-            dt1 = objDbfunctions.FunQry("select code_khososiat from p_avtaahodat_mohasebat where code_khososiat='" & Val(TextboxX_fensaroAll1.Text) & "' and code_estekhdam='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and name_taahodat=N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
-            If Trim(TextboxX_fensaroAll1.Text) = "" Or dt1.Rows.Count < 1 Then
+            dt1 = objDbfunctions.FunQry("select code_khososiat from p_avtaahodat_mohasebat where code_khososiat='" & Val(TextboxX_chekadAll1.Text) & "' and code_estekhdam='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and name_taahodat=N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+            If Trim(TextboxX_chekadAll1.Text) = "" Or dt1.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "لطفا محاسبات را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
                 ButtonX1.Focus()
                 Exit Function

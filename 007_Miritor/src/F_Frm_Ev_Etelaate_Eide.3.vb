@@ -283,7 +283,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         Catch ex As Exception
 
         End Try
-        TextboxX_fensaroAll1.Text = DataGridView1.Rows.Count
+        TextboxX_chekadAll1.Text = DataGridView1.Rows.Count
 
         s1.Clear()
         s2.Clear()

@@ -47,7 +47,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         t1.Focus()
         s_code_p = ""
         s_name = ""
-        TextboxX_fensaroAll1.Clear()
+        TextboxX_chekadAll1.Clear()
         t1.Enabled = True
         c1.Enabled = True
         CheckBox8.Checked = False
@@ -182,7 +182,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         DataGridView1.DataSource = Nothing
         s_code_p = ""
         s_name = ""
-        TextboxX_fensaroAll1.Clear()
+        TextboxX_chekadAll1.Clear()
         t1.Enabled = True
         t1.Enabled = True
 
@@ -247,7 +247,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
                 t1.Focus()
                 s_code_p = ""
                 s_name = ""
-                TextboxX_fensaroAll1.Clear()
+                TextboxX_chekadAll1.Clear()
                 t1.Enabled = True
                 c1.Enabled = True
                 CheckBox8.Checked = False

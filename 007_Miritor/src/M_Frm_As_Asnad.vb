@@ -156,10 +156,10 @@ Partial Public Class M_Frm_As_Asnad
             set_data_mali_shardari()
             Try
                 ' The voucher number is taken from the second column, which holds code_s.
-                Form_show.shomare_sanad = Val(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString) 'shomare_sanad
+                calriro.Form_show.shomare_sanad = Val(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString) 'shomare_sanad
             Catch ex As Exception
             End Try
-            form_sanad_show()
+            calriro.Form_show.form_sanad_show()
         End If
     End Sub
 

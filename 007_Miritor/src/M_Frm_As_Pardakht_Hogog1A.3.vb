@@ -165,7 +165,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                 tt2.Enabled = False
                 tt3.Enabled = False
                 tt4.Enabled = False
-                TextboxX_fensaroAll1.Enabled = False
+                TextboxX_chekadAll1.Enabled = False
                 Combobox_fensaro1.Enabled = False
 
                 ToolStripButton10.Enabled = False
@@ -236,7 +236,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         tt3.Enabled = True
         tt4.Enabled = True
 
-        TextboxX_fensaroAll1.Enabled = True
+        TextboxX_chekadAll1.Enabled = True
         Combobox_fensaro1.Enabled = True
 
         ' Index 0 of c2 is the only choice that uses t11, t12, t15 and the tt fields. Any other

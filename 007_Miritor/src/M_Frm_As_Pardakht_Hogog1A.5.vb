@@ -184,7 +184,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                 .Connection = setcon()
                 .CommandText = "insert into p_As_Pardakht_Hogog_sarbarg (salAs,mahAs,salmali,code,sal,mah,noe_mande    ,  code_a, code_sh, code_b, code_da, code_dy)values (@salAs,@mahAs,@salmali,@code,@sal,@mah,@noe_mande ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
 
-                .Parameters.AddWithValue("@salAs", Val(TextboxX_fensaroAll1.Text))
+                .Parameters.AddWithValue("@salAs", Val(TextboxX_chekadAll1.Text))
                 ' Months are stored 1 to 12 (SelectedIndex + 1), but noe_mande stores c3's raw
                 ' 0-based index.
                 .Parameters.AddWithValue("@mahAs", Combobox_fensaro1.SelectedIndex + 1)
