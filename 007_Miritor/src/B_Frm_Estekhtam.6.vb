@@ -407,7 +407,7 @@ Partial Public Class B_Frm_Estekhtam
 
     End Sub
 
-    Private Sub c3_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub c3_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles c3.Click
 
     End Sub
 

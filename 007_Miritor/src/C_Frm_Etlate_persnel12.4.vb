@@ -204,10 +204,10 @@ Partial Public Class C_Frm_Etlate_persnel12
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         dg_select()
     End Sub
-    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         dg_select()
         If e.KeyCode = Keys.Right Then
             ComboBox3.Focus()
@@ -312,23 +312,23 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Me.Close()
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         sabt_p()
     End Sub
 
-    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editToolStripButton.Click
         edit_p()
     End Sub
 
-    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteToolStripButton.Click
         delete_p()
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         TDeh.Clear()
         set_data.code_a = code_a
         set_data.code_sh = code_sh
@@ -339,7 +339,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         reset_p()
     End Sub
 
-    Private Sub ButtonX13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX13.Click
         ' The dialog opens only if sabte_farii leaves at least one row in dtab. Its first two
         ' columns are copied into the dialog.
         sabte_farii()
@@ -361,7 +361,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         End If
     End Sub
 
-    Private Sub ButtonX11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX11.Click
         ' Same flow as the bank account button, but it opens the address dialog.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub

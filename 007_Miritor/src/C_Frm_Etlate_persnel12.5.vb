@@ -10,7 +10,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         Return Replace(value, "'", "''")
     End Function
 
-    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX10.Click
         sabte_farii()
         ' When sabte_farii leaves dtab with no rows, no sub-form opens and the record is not
         ' marked.
@@ -44,7 +44,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ButtonX9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX9.Click
         ' Same flow as ButtonX10_Click, for the work-history form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -69,7 +69,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX8.Click
         ' Same flow as ButtonX10_Click, for the education form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -94,7 +94,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         ' Same flow as ButtonX10_Click, for the bank form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ButtonX12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX12.Click
         ' Same flow as ButtonX10_Click, for the insurance form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -143,7 +143,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
         ' Same flow as ButtonX10_Click, for the other-details form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -168,7 +168,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ' The filter dialog opens only while the personnel code box is enabled.
         If Not TextBox1.Enabled Then Exit Sub
 
@@ -178,7 +178,7 @@ Partial Public Class C_Frm_Etlate_persnel12
     End Sub
 
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         ' Same flow as ButtonX10_Click, for the tax form.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub
@@ -479,7 +479,7 @@ Partial Public Class C_Frm_Etlate_persnel12
     ''' Sets the extra WHERE part used by dg_show_p. Text matching none of the three options leaves
     ''' shart unchanged.
     ''' </summary>
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         If Not TextBox1.Enabled Then Exit Sub
         If Trim(ComboBox3.Text) = "فعال" Then
             shart = " and g_fal <> 1 "

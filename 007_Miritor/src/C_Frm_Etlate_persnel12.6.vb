@@ -1,7 +1,7 @@
 Partial Class C_Frm_Etlate_persnel12
     Inherits System.Windows.Forms.Form
 #Region "need for vb2.0 colsing change"
-    Private Sub TextBox13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox13.TextChanged
         ' Filtering is skipped while TextBox1 is disabled.
         If TextBox1.Enabled = False Then Exit Sub
         If Trim(TextBox13.Text) <> "" Then
@@ -16,7 +16,7 @@ Partial Class C_Frm_Etlate_persnel12
         If TextBox2.Enabled = False Then TextBox1.Clear()
     End Sub
 
-    Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.TextChanged
         If TextBox1.Enabled = False Then Exit Sub
         If Trim(TextBox12.Text) <> "" Then
             ' Code search matches any part of the code, so "12" also finds "0000001234".
@@ -34,11 +34,11 @@ Partial Class C_Frm_Etlate_persnel12
     ''' Entering one search box clears the other, so only one of the code or name boxes holds text
     ''' at a time.
     ''' </summary>
-    Private Sub TextBox13_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox13_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox13.Enter
         TextBox12.Clear()
     End Sub
 
-    Private Sub TextBox12_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox12_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.Enter
         TextBox13.Clear()
     End Sub
 
@@ -55,10 +55,10 @@ Partial Class C_Frm_Etlate_persnel12
         End Try
     End Sub
 
-    Private Sub TextBox12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox12.KeyDown
     End Sub
 
-    Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The first Enter only closes an open drop-down. A second Enter moves focus to the
             ' grid.
@@ -77,7 +77,7 @@ Partial Class C_Frm_Etlate_persnel12
         If e.KeyCode = Keys.Right Then e.Handled = True
     End Sub
 
-    Private Sub TextBox13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox13.KeyDown
         If e.KeyCode = Keys.Enter Then
             Try
             Catch ex As Exception
@@ -90,7 +90,7 @@ Partial Class C_Frm_Etlate_persnel12
         If e.KeyCode = Keys.Right Then TextBox12.Focus()
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
 
         Dim s_karbar As String = ""
 
@@ -197,7 +197,7 @@ Partial Class C_Frm_Etlate_persnel12
         If e.KeyCode = Keys.Up Then TextBox11.Focus()
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         reset_filter()
     End Sub
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
@@ -252,7 +252,7 @@ Partial Class C_Frm_Etlate_persnel12
         ComboBox2.SelectedItem = 0
     End Sub
 
-    Private Sub ComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.Enter
         TextBox12.Clear()
         TextBox13.Clear()
 
@@ -262,7 +262,7 @@ Partial Class C_Frm_Etlate_persnel12
     ''' <summary>
     ''' Focus is passed straight to the navigator, so this box cannot be typed into.
     ''' </summary>
-    Private Sub TextBox14_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox14_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox14.Enter
         Me.ActiveControl = BindingNavigator1
     End Sub
 
@@ -304,7 +304,7 @@ Partial Class C_Frm_Etlate_persnel12
         If Trim(TextBox9.Text) = "0" Then TextBox9.Clear()
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         sabte_farii()
 
         ' Stops before the dialog when dtab has no rows after sabte_farii.
@@ -343,7 +343,7 @@ Partial Class C_Frm_Etlate_persnel12
     End Sub
 
 
-    Private Sub TDeh_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TDeh_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TDeh.KeyDown
         If e.KeyCode = Keys.Enter Then TextBox1.Focus()
 
         ' F1 opens the unit form only while the delete button is disabled. The list is then

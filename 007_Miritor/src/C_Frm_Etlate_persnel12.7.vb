@@ -3,12 +3,12 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
 
-    Private Sub حکمکارگزینیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub حکمکارگزینیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles حکمکارگزینیToolStripMenuItem.Click
         Frm_Main_payroll.SetNoeNarmafzar()
         F_Frm_Ev_Ahkam.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         ' An empty list is not exported, so no blank spreadsheet is produced.
         If dt.Rows.Count < 1 Then
             Exit Sub
@@ -16,7 +16,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         ClsFunction.ExportToExcel(dt, "")
     End Sub
 
-    Private Sub DataGridView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataGridView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.Click
         dg_select()
     End Sub
 
@@ -30,7 +30,7 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub GroupPanel1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GroupPanel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupPanel1.Click
 
     End Sub
     Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click

@@ -159,7 +159,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
 
 #Region "dg1 cellendedit"
-    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
     End Sub
 

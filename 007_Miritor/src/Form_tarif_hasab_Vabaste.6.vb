@@ -262,7 +262,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
     End Sub
 
-    Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         Try
             TextboxX_fensaro3.Text = TextboxX_fensaro1.Text & Val((DataGridView3.CurrentRow.Cells(0).Value.ToString)).ToString()
             TextboxX_fensaro4.Text = DataGridView3.CurrentRow.Cells(1).Value.ToString.ToString()
@@ -392,7 +392,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Form_Address.ShowDialog()
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX1.Click
         Form_Entekhabe_groh_vabaste.noe = 3
         Form_Entekhabe_groh_vabaste.ShowDialog()
         Form_Entekhabe_groh_vabaste.Dispose()
@@ -418,7 +418,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         TextBox2.Focus()
     End Sub
 
-    Private Sub c1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub c1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1.SelectedIndexChanged
 
         gofl = ""
 

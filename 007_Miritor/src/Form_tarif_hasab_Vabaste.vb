@@ -105,7 +105,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     End Sub
 
 
-    Private Sub Form_tarif_hasab_Vabaste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_tarif_hasab_Vabaste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Limits the full code built in reset2 to 8 characters.
         TextBoxX14.MaxLength = 8
         ' Levels two to four are shown only when salsalmali is above 1398 and NoeMali is 1.
@@ -158,7 +158,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     End Sub
 
 
-    Private Sub TextBoxX14_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxX14_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX14.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             TextBox2.Focus()
         End If
@@ -234,7 +234,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     ''' <summary>
     ''' Same column mapping as DataGridView1.
     ''' </summary>
-    Private Sub DataGridView3_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellEnter
         Try
             TextBox1.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value)

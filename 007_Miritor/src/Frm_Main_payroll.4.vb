@@ -474,7 +474,7 @@ out:
         B_Frm_sazeman.Dispose()
     End Sub
 
-    Private Sub SideBar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SideBar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SideBar1.Click
 
     End Sub
 

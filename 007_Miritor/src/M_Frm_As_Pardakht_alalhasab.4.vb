@@ -6,7 +6,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
 
 
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         Dim dt As New DataTable
 
@@ -194,13 +194,13 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
 
         End If
     End Sub
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
 
 
         print()
 
     End Sub
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
 
 
         G_Frm_M_ListBankMelli1AlalHesab.ShowDialog()
