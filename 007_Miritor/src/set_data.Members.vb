@@ -115,11 +115,13 @@ Partial Public Class set_data
     Public Shared Sub Lode()
         Form_Tarif_Deh_a.ShowDialog()
         Form_Tarif_Deh_a.Dispose()
-        If Not My.Forms.Frm_Main_payroll.Visible Then
-            If code_dy Is Nothing OrElse code_dy = "" Then Exit Sub
-            My.Forms.Frm_Main_payroll.ShowDialog()
-            My.Forms.Frm_Main_payroll.Dispose()
-        End If
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is Frm_Main_payroll AndAlso f.Visible Then Exit Sub
+        Next
+        If code_dy Is Nothing OrElse code_dy = "" Then Exit Sub
+        ' The default instance: the payroll's forms address the main window through it.
+        My.Forms.Frm_Main_payroll.ShowDialog()
+        My.Forms.Frm_Main_payroll.Dispose()
     End Sub
 
     ''' <summary>
