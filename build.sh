@@ -15,12 +15,15 @@ PASS1="004_fensaro/src/fensaro.vbproj
 003_SelbeTo/src/SelbeTo.vbproj
 005_calriro/src/calriro.vbproj
 006_mivirel/src/mivirel.vbproj
-007_Miritor/src/Miritor.vbproj"
+007_Miritor/src/Miritor.vbproj
+002_Bravara/src/Bravara.csproj"
 # Pass 2: full builds, against the others' reference assemblies, into bin/; with the stand-ins.
 PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
 004_fensaro/src/fensaro.vbproj
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
-009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj"
+009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
+003_SelbeTo/src/SelbeTo.vbproj
+002_Bravara/src/Bravara.csproj"
 
 B="dotnet build -nologo -v:q -clp:ErrorsOnly -p:WarningLevel=0"
 fail=0

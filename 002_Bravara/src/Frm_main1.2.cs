@@ -735,7 +735,7 @@ namespace Bravara
         /// </summary>
         private void buttonCommand11_Click(object sender, CommandEventArgs e)
         {
-            calriro.Form_darbare A = new calriro.Form_darbare();
+            Fensaro.Frm_darbare A = new Fensaro.Frm_darbare();
             A.KeyPreview = true;
             A.KeyDown += A_KeyDown;
             A.ShowDialog();
