@@ -1217,6 +1217,18 @@ CREATE TABLE [dbo].[transmission] (
 )
 GO
 
+CREATE TABLE [dbo].[UserD] (
+    [code_a] char(10) NOT NULL,
+    [id] int NOT NULL,
+    [code_sh] char(10) NOT NULL,
+    [code_b] char(10) NOT NULL,
+    [code_da] char(10) NOT NULL,
+    [code_dy] nvarchar(50) NOT NULL,
+    [Sath] nvarchar(50) NULL,
+    CONSTRAINT [PK_UserD_1] PRIMARY KEY ([id], [code_a], [code_sh], [code_b], [code_da], [code_dy])
+)
+GO
+
 CREATE TABLE [dbo].[zamayem] (
     [IdKarbar] int NULL DEFAULT ((0)),
     [salmali] int NULL,

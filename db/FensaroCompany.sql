@@ -5835,6 +5835,33 @@ WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
           AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
 GO
 
+-- Payroll voucher lines of month @sal/@mah for the village @code_da/@code_dy (M_Frm_As_Asnad_Riz
+-- groups them by account): each pay result of the month on the account of its benefit (debit),
+-- deduction (credit) or employer obligation (debit); @code_estekhdam 0 takes every employment type.
+CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @sal int, @code_estekhdam int, @mah int)
+RETURNS table AS RETURN (
+SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+       h.magdar AS bad, 0 AS bas, 1 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+UNION ALL
+SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+       0 AS bad, h.magdar AS bas, 2 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+UNION ALL
+SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+       h.magdar AS bad, 0 AS bas, 3 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam))
+GO
+
 -- ---------------------------------------------------------------------------------------------
 -- Views of the chart of accounts that the code reads but never creates.
 -- ---------------------------------------------------------------------------------------------
