@@ -1,4 +1,0 @@
-Partial Class Form_SoratjalaseTahvil
-    ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
-    Public set_narmafzar As String = ""
-End Class

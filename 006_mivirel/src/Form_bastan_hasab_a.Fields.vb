@@ -1,5 +1,0 @@
-Partial Class Form_bastan_hasab_a
-    ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
-    Public dtab6 As String = ""
-    Public s As String = ""
-End Class
