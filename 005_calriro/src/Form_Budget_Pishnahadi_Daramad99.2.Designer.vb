@@ -3,17 +3,17 @@ Partial Class Form_Budget_Pishnahadi_Daramad99
 
     Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents TextBoxX3 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX2 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX1 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
     Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents TextBoxX11 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX12 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX11 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX12 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
     Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
     Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
@@ -28,20 +28,20 @@ Partial Class Form_Budget_Pishnahadi_Daramad99
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX8 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX9 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX10 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX8 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX9 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX10 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX5 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX6 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX7 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX5 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX6 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX7 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX20 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX20 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX4 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX4 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip

@@ -28,9 +28,9 @@ Partial Public Class Form_DaramadTax
     Public noe As Integer
     Public tager_shomare As Integer
 
-    Friend WithEvents TextBox3 As chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBox2 As chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBox1 As chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBox3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBox2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBox1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TextboxX_chekad4 As chekadTexbox.TextboxX_chekad

@@ -7,13 +7,13 @@ Partial Public Class Form_Kh_Takhsis1
 
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents t5 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents t3 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents t2 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents t1 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t5 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents t4 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents TextBox22 As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents t7 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t7 As calriro.fensaroTexbox.TextboxX_fensaro
 
     Dim namekarbar As String
     Public k As Integer

@@ -4,39 +4,39 @@ Partial Class Form_Taraze_Jame
     Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents GroupPanel4 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents t51 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t51 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n51 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n51 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents tT18 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents tT17 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT18 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents tT17 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents tT15 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents tT13 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents tT16 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT15 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents tT13 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents tT16 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents RadioButtonT2 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButtonT1 As System.Windows.Forms.RadioButton
-    Friend WithEvents tT14 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents tT14 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
-    Friend WithEvents t56 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t56 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n56 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t55 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n56 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t55 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n55 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t54 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n55 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t54 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n54 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t53 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n54 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t53 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n53 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t52 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n53 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t52 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n52 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n52 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents DockSite2 As DevComponents.DotNetBar.DockSite
     Friend WithEvents DockSite1 As DevComponents.DotNetBar.DockSite

@@ -41,42 +41,42 @@ Partial Public Class Form_Taraze_Jame
     Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents expandablePanel1 As DevComponents.DotNetBar.ExpandablePanel
     Friend WithEvents textEvents As System.Windows.Forms.TextBox
-    Friend WithEvents t12 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t12 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n12 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t11 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n12 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t11 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n11 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t510 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n11 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t510 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n10 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t59 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n10 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t59 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n59 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t58 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n59 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t58 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n58 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t57 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n58 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t57 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents n57 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t6 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents n57 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t6 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm6 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t5 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm6 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t5 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm5 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t4 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm5 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t4 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm4 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t3 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm4 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t3 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm3 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm3 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t2 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm2 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents t1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm2 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents t1 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nm1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents nm1 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX

@@ -15,7 +15,7 @@ Partial Public Class Form_sanad_ha1Del
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents TextBoxX2 As chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
     Friend WithEvents t_d_s As System.Windows.Forms.TextBox
     Friend WithEvents t_d_t As System.Windows.Forms.TextBox

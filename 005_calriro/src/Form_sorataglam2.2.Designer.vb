@@ -24,16 +24,16 @@ Partial Class Form_sorataglam2
     Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
     Friend WithEvents سندهزینهقطعیToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupPanel6 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents TextBoxX1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX1 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents CheckBox2 As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents Ch2 As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents فرمتنخواهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Ch1 As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
     Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
-    Friend WithEvents TextBoxX5 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX5 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX6 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX6 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
     Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem

@@ -6,9 +6,9 @@ Imports calriro.mycontrol
 Partial Public Class Form_sorataglam2
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextBox3 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents TextBox2 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents TextBox1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBox3 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBox2 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBox1 As calriro.chekadTexbox.TextboxX_chekad
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TextBoxX4 As DevComponents.DotNetBar.Controls.TextBoxX

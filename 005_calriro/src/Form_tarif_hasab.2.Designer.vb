@@ -20,9 +20,9 @@ Partial Class Form_tarif_hasab
     Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
     Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX1 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX2 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents ComboItem1 As DevComponents.Editors.ComboItem
@@ -35,10 +35,10 @@ Partial Class Form_tarif_hasab
     Friend WithEvents ComboItem12 As DevComponents.Editors.ComboItem
     Friend WithEvents ComboItem13 As DevComponents.Editors.ComboItem
     Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX9 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextBoxX10 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX9 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextBoxX10 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX13 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX13 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ButtonX4 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents TabControlPanel4 As DevComponents.DotNetBar.TabControlPanel

@@ -9,9 +9,9 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
     Friend WithEvents DataGridView4 As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
-    Friend WithEvents TextBoxX14 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents t2 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents t3 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextBoxX14 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t2 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents t3 As calriro.fensaroTexbox.TextboxX_fensaro
 
     ''' <summary>
     ''' dtab is reused for the name check and for each year's lookup.
