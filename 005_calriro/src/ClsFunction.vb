@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 ''' connection of its own: the company, system and attachment databases are Fensaro's open
 ''' connections (Fensaro.set_data.con, con_Sys, conImage).
 ''' </summary>
-Public Class ClsFunction
+Partial Public Class ClsFunction
 
     Public strerr As String = ""
 

@@ -10,7 +10,7 @@ Partial Public Class Form_ChapChek1
     ''' <summary>
     ''' Numbers longer than 15 characters return a fixed text instead of words.
     ''' </summary>
-    Function Adad(ByVal Number As Double) As String
+    Public Shared Function Adad(ByVal Number As Double) As String
         If Number = 0 Then Adad = "صفر"
         Dim Norm() As Double
         ReDim Norm(4)
@@ -61,7 +61,7 @@ Partial Public Class Form_ChapChek1
     ''' Spells 0 to 999. Zero gives an empty string, which callers test to decide whether to add a
     ''' joining " و ".
     ''' </summary>
-    Function Three(ByVal Number As Integer) As String
+    Public Shared Function Three(ByVal Number As Integer) As String
         Dim j, k As Long
         Dim strWords As String = ""
         Dim Norm(2) As Byte
