@@ -1,0 +1,52 @@
+''' <summary>
+''' Form_Kh_Tarif_Agsatjarayem: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_Kh_Tarif_Agsatjarayem
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents t2 As TextBox
+    Friend WithEvents t1 As TextBox
+    Friend WithEvents dta As DataGridView
+    Friend WithEvents t9 As TextBox
+    Friend WithEvents t10 As TextBox
+    Friend WithEvents GridEX1 As Janus.Windows.GridEX.GridEX
+    Public code_g_daramad As String = ""
+    Public code_k_daramad As String = ""
+    Public code_m_daramad As String = ""
+    Public code_t_daramad As String = ""
+    Public code_t2_daramad As String = ""
+    Public code_gv_daramad As Integer
+    Public code_zv_daramad As Integer
+
+    Public Sub New()
+        Dim flow As New FlowLayoutPanel
+        flow.Dock = DockStyle.Fill
+        flow.AutoScroll = True
+        t2 = New TextBox
+        t2.Name = "t2"
+        flow.Controls.Add(t2)
+        t1 = New TextBox
+        t1.Name = "t1"
+        flow.Controls.Add(t1)
+        dta = New DataGridView
+        dta.Name = "dta"
+        dta.Size = New Size(760, 300)
+        flow.Controls.Add(dta)
+        t9 = New TextBox
+        t9.Name = "t9"
+        flow.Controls.Add(t9)
+        t10 = New TextBox
+        t10.Name = "t10"
+        flow.Controls.Add(t10)
+        GridEX1 = New Janus.Windows.GridEX.GridEX
+        GridEX1.Name = "GridEX1"
+        GridEX1.Size = New Size(760, 300)
+        flow.Controls.Add(GridEX1)
+        Controls.Add(flow)
+        Name = "Form_Kh_Tarif_Agsatjarayem"
+        Text = "Form_Kh_Tarif_Agsatjarayem"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

@@ -1,0 +1,15 @@
+''' <summary>
+''' Form_Tarif_Sharh1: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_Tarif_Sharh1
+    Inherits System.Windows.Forms.Form
+
+
+    Public Sub New()
+        Name = "Form_Tarif_Sharh1"
+        Text = "Form_Tarif_Sharh1"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

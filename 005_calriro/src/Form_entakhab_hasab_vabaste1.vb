@@ -1,0 +1,25 @@
+''' <summary>
+''' Form_entakhab_hasab_vabaste1: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_entakhab_hasab_vabaste1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridView1 As Janus.Windows.GridEX.GridEX
+    Public shart As String = ""
+
+    Public Sub New()
+        Dim flow As New FlowLayoutPanel
+        flow.Dock = DockStyle.Fill
+        flow.AutoScroll = True
+        DataGridView1 = New Janus.Windows.GridEX.GridEX
+        DataGridView1.Name = "DataGridView1"
+        DataGridView1.Size = New Size(760, 300)
+        flow.Controls.Add(DataGridView1)
+        Controls.Add(flow)
+        Name = "Form_entakhab_hasab_vabaste1"
+        Text = "Form_entakhab_hasab_vabaste1"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

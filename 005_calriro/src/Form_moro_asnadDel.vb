@@ -1,0 +1,15 @@
+''' <summary>
+''' Form_moro_asnadDel: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_moro_asnadDel
+    Inherits System.Windows.Forms.Form
+
+
+    Public Sub New()
+        Name = "Form_moro_asnadDel"
+        Text = "Form_moro_asnadDel"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+Partial Class Form_salmali
+    ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
+    Public Encryptor As String = ""
+    Public TestSabt As Boolean
+End Class
