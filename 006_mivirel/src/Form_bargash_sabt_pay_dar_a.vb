@@ -1,0 +1,15 @@
+''' <summary>
+''' Form_bargash_sabt_pay_dar_a: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_bargash_sabt_pay_dar_a
+    Inherits System.Windows.Forms.Form
+
+
+    Public Sub New()
+        Name = "Form_bargash_sabt_pay_dar_a"
+        Text = "Form_bargash_sabt_pay_dar_a"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

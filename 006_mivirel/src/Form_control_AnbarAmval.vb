@@ -1,0 +1,83 @@
+''' <summary>
+''' Form_control_AnbarAmval: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_control_AnbarAmval
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox7 As TextBox
+    Friend WithEvents TextBox13 As TextBox
+    Friend WithEvents TextBox5 As TextBox
+    Friend WithEvents TextBox8 As TextBox
+    Friend WithEvents TextBox10 As TextBox
+    Friend WithEvents TextBox9 As TextBox
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents TextBox3 As TextBox
+    Friend WithEvents TextBox4 As TextBox
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents RadioButton1 As RadioButton
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents TextBox2 As TextBox
+    Friend WithEvents CheckBox8 As CheckBox
+    Friend WithEvents CheckBox4 As CheckBox
+    Friend WithEvents CheckBox2 As CheckBox
+
+    Public Sub New()
+        Dim flow As New FlowLayoutPanel
+        flow.Dock = DockStyle.Fill
+        flow.AutoScroll = True
+        TextBox7 = New TextBox
+        TextBox7.Name = "TextBox7"
+        flow.Controls.Add(TextBox7)
+        TextBox13 = New TextBox
+        TextBox13.Name = "TextBox13"
+        flow.Controls.Add(TextBox13)
+        TextBox5 = New TextBox
+        TextBox5.Name = "TextBox5"
+        flow.Controls.Add(TextBox5)
+        TextBox8 = New TextBox
+        TextBox8.Name = "TextBox8"
+        flow.Controls.Add(TextBox8)
+        TextBox10 = New TextBox
+        TextBox10.Name = "TextBox10"
+        flow.Controls.Add(TextBox10)
+        TextBox9 = New TextBox
+        TextBox9.Name = "TextBox9"
+        flow.Controls.Add(TextBox9)
+        TextBox6 = New TextBox
+        TextBox6.Name = "TextBox6"
+        flow.Controls.Add(TextBox6)
+        TextBox3 = New TextBox
+        TextBox3.Name = "TextBox3"
+        flow.Controls.Add(TextBox3)
+        TextBox4 = New TextBox
+        TextBox4.Name = "TextBox4"
+        flow.Controls.Add(TextBox4)
+        CheckBox1 = New CheckBox
+        CheckBox1.Name = "CheckBox1"
+        flow.Controls.Add(CheckBox1)
+        RadioButton1 = New RadioButton
+        RadioButton1.Name = "RadioButton1"
+        flow.Controls.Add(RadioButton1)
+        TextBox1 = New TextBox
+        TextBox1.Name = "TextBox1"
+        flow.Controls.Add(TextBox1)
+        TextBox2 = New TextBox
+        TextBox2.Name = "TextBox2"
+        flow.Controls.Add(TextBox2)
+        CheckBox8 = New CheckBox
+        CheckBox8.Name = "CheckBox8"
+        flow.Controls.Add(CheckBox8)
+        CheckBox4 = New CheckBox
+        CheckBox4.Name = "CheckBox4"
+        flow.Controls.Add(CheckBox4)
+        CheckBox2 = New CheckBox
+        CheckBox2.Name = "CheckBox2"
+        flow.Controls.Add(CheckBox2)
+        Controls.Add(flow)
+        Name = "Form_control_AnbarAmval"
+        Text = "Form_control_AnbarAmval"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

@@ -1,0 +1,151 @@
+''' <summary>
+''' Form_filter_check_m_ka: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_filter_check_m_ka
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox5 As TextBox
+    Friend WithEvents TextBox33 As TextBox
+    Friend WithEvents TextBox3 As TextBox
+    Friend WithEvents TextBox32 As TextBox
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents TextBox31 As TextBox
+    Friend WithEvents TextBox24 As TextBox
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents TextBox8 As TextBox
+    Friend WithEvents TextBox29 As TextBox
+    Friend WithEvents TextBox20 As TextBox
+    Friend WithEvents TextBox17 As TextBox
+    Friend WithEvents TextBox30 As TextBox
+    Friend WithEvents TextBox14 As TextBox
+    Friend WithEvents TextBox9 As TextBox
+    Friend WithEvents TextBox25 As TextBox
+    Friend WithEvents TextBox15 As TextBox
+    Friend WithEvents TextBox21 As TextBox
+    Friend WithEvents TextBox18 As TextBox
+    Friend WithEvents TextBox19 As TextBox
+    Friend WithEvents TextBox28 As TextBox
+    Friend WithEvents TextBox12 As TextBox
+    Friend WithEvents TextBox26 As TextBox
+    Friend WithEvents TextBox11 As TextBox
+    Friend WithEvents TextBox36 As TextBox
+    Friend WithEvents TextBox7 As TextBox
+    Friend WithEvents TextBox35 As TextBox
+    Friend WithEvents TextBox4 As TextBox
+    Friend WithEvents TextBox77 As TextBox
+    Friend WithEvents TextBox63 As TextBox
+    Friend WithEvents TextBox22 As TextBox
+    Friend WithEvents TextBox13 As TextBox
+    Friend WithEvents TextBox61 As TextBox
+
+    Public Sub New()
+        Dim flow As New FlowLayoutPanel
+        flow.Dock = DockStyle.Fill
+        flow.AutoScroll = True
+        TextBox5 = New TextBox
+        TextBox5.Name = "TextBox5"
+        flow.Controls.Add(TextBox5)
+        TextBox33 = New TextBox
+        TextBox33.Name = "TextBox33"
+        flow.Controls.Add(TextBox33)
+        TextBox3 = New TextBox
+        TextBox3.Name = "TextBox3"
+        flow.Controls.Add(TextBox3)
+        TextBox32 = New TextBox
+        TextBox32.Name = "TextBox32"
+        flow.Controls.Add(TextBox32)
+        TextBox6 = New TextBox
+        TextBox6.Name = "TextBox6"
+        flow.Controls.Add(TextBox6)
+        TextBox31 = New TextBox
+        TextBox31.Name = "TextBox31"
+        flow.Controls.Add(TextBox31)
+        TextBox24 = New TextBox
+        TextBox24.Name = "TextBox24"
+        flow.Controls.Add(TextBox24)
+        TextBox1 = New TextBox
+        TextBox1.Name = "TextBox1"
+        flow.Controls.Add(TextBox1)
+        TextBox8 = New TextBox
+        TextBox8.Name = "TextBox8"
+        flow.Controls.Add(TextBox8)
+        TextBox29 = New TextBox
+        TextBox29.Name = "TextBox29"
+        flow.Controls.Add(TextBox29)
+        TextBox20 = New TextBox
+        TextBox20.Name = "TextBox20"
+        flow.Controls.Add(TextBox20)
+        TextBox17 = New TextBox
+        TextBox17.Name = "TextBox17"
+        flow.Controls.Add(TextBox17)
+        TextBox30 = New TextBox
+        TextBox30.Name = "TextBox30"
+        flow.Controls.Add(TextBox30)
+        TextBox14 = New TextBox
+        TextBox14.Name = "TextBox14"
+        flow.Controls.Add(TextBox14)
+        TextBox9 = New TextBox
+        TextBox9.Name = "TextBox9"
+        flow.Controls.Add(TextBox9)
+        TextBox25 = New TextBox
+        TextBox25.Name = "TextBox25"
+        flow.Controls.Add(TextBox25)
+        TextBox15 = New TextBox
+        TextBox15.Name = "TextBox15"
+        flow.Controls.Add(TextBox15)
+        TextBox21 = New TextBox
+        TextBox21.Name = "TextBox21"
+        flow.Controls.Add(TextBox21)
+        TextBox18 = New TextBox
+        TextBox18.Name = "TextBox18"
+        flow.Controls.Add(TextBox18)
+        TextBox19 = New TextBox
+        TextBox19.Name = "TextBox19"
+        flow.Controls.Add(TextBox19)
+        TextBox28 = New TextBox
+        TextBox28.Name = "TextBox28"
+        flow.Controls.Add(TextBox28)
+        TextBox12 = New TextBox
+        TextBox12.Name = "TextBox12"
+        flow.Controls.Add(TextBox12)
+        TextBox26 = New TextBox
+        TextBox26.Name = "TextBox26"
+        flow.Controls.Add(TextBox26)
+        TextBox11 = New TextBox
+        TextBox11.Name = "TextBox11"
+        flow.Controls.Add(TextBox11)
+        TextBox36 = New TextBox
+        TextBox36.Name = "TextBox36"
+        flow.Controls.Add(TextBox36)
+        TextBox7 = New TextBox
+        TextBox7.Name = "TextBox7"
+        flow.Controls.Add(TextBox7)
+        TextBox35 = New TextBox
+        TextBox35.Name = "TextBox35"
+        flow.Controls.Add(TextBox35)
+        TextBox4 = New TextBox
+        TextBox4.Name = "TextBox4"
+        flow.Controls.Add(TextBox4)
+        TextBox77 = New TextBox
+        TextBox77.Name = "TextBox77"
+        flow.Controls.Add(TextBox77)
+        TextBox63 = New TextBox
+        TextBox63.Name = "TextBox63"
+        flow.Controls.Add(TextBox63)
+        TextBox22 = New TextBox
+        TextBox22.Name = "TextBox22"
+        flow.Controls.Add(TextBox22)
+        TextBox13 = New TextBox
+        TextBox13.Name = "TextBox13"
+        flow.Controls.Add(TextBox13)
+        TextBox61 = New TextBox
+        TextBox61.Name = "TextBox61"
+        flow.Controls.Add(TextBox61)
+        Controls.Add(flow)
+        Name = "Form_filter_check_m_ka"
+        Text = "Form_filter_check_m_ka"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

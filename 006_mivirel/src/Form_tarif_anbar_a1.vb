@@ -1,0 +1,15 @@
+''' <summary>
+''' Form_tarif_anbar_a1: a form other forms open; it holds the controls and values they set and read.
+''' </summary>
+Public Class Form_tarif_anbar_a1
+    Inherits System.Windows.Forms.Form
+
+
+    Public Sub New()
+        Name = "Form_tarif_anbar_a1"
+        Text = "Form_tarif_anbar_a1"
+        ClientSize = New Size(800, 500)
+        RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class
