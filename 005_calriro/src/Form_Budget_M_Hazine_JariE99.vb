@@ -5,7 +5,7 @@ Public Class Form_Budget_M_Hazine_JariE99
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents t2 As TextBox
-    Public OfficeFormAdorner1 As String = ""
+    Public OfficeFormAdorner1 As New Janus.Windows.Ribbon.OfficeFormAdorner
     Public Noe As Integer
 
     Public Sub New()

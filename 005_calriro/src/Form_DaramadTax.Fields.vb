@@ -2,5 +2,4 @@ Partial Class Form_DaramadTax
     ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
     Public copynamekaladasharh As Boolean
     Public formatDarkhastKharid As String = ""
-    Public set_report As String = ""
 End Class

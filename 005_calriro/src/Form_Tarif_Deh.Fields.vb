@@ -1,4 +1,3 @@
 Partial Class Form_Tarif_Deh
     ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
-    Public JsonConvert As String = ""
 End Class

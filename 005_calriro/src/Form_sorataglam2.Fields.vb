@@ -1,5 +1,4 @@
 Partial Class Form_sorataglam2
     ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
     Public formatDarkhastKharid As String = ""
-    Public MessageTyp As String = ""
 End Class

@@ -28,3 +28,8 @@ Public Class PubMsgbox
         [Error] = 2
     End Enum
 End Class
+
+Public Enum MessageTyp
+    MsgInfo = 1
+    MsgError = 2
+End Enum
