@@ -6,11 +6,11 @@ Public Class Form_AddressAll
 
     Friend WithEvents te3 As TextBox
     Friend WithEvents te4 As TextBox
-    Friend WithEvents t1 As TextBox
-    Friend WithEvents t2 As TextBox
     Public g As String = ""
     Public k As String = ""
     Public m As String = ""
+    Public t1 As String = ""
+    Public t2 As Integer
     Public v1 As Integer
     Public v2 As Integer
 
@@ -24,12 +24,6 @@ Public Class Form_AddressAll
         te4 = New TextBox
         te4.Name = "te4"
         flow.Controls.Add(te4)
-        t1 = New TextBox
-        t1.Name = "t1"
-        flow.Controls.Add(t1)
-        t2 = New TextBox
-        t2.Name = "t2"
-        flow.Controls.Add(t2)
         Controls.Add(flow)
         Name = "Form_AddressAll"
         Text = "Form_AddressAll"

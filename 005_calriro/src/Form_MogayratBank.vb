@@ -5,12 +5,12 @@ Public Class Form_MogayratBank
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents TextBox5 As TextBox
-    Friend WithEvents t1 As TextBox
-    Friend WithEvents t2 As TextBox
     Friend WithEvents TextBox6 As TextBox
     Public g As String = ""
     Public k As String = ""
     Public m As String = ""
+    Public t1 As String = ""
+    Public t2 As String = ""
 
     Public Sub New()
         Dim flow As New FlowLayoutPanel
@@ -19,12 +19,6 @@ Public Class Form_MogayratBank
         TextBox5 = New TextBox
         TextBox5.Name = "TextBox5"
         flow.Controls.Add(TextBox5)
-        t1 = New TextBox
-        t1.Name = "t1"
-        flow.Controls.Add(t1)
-        t2 = New TextBox
-        t2.Name = "t2"
-        flow.Controls.Add(t2)
         TextBox6 = New TextBox
         TextBox6.Name = "TextBox6"
         flow.Controls.Add(TextBox6)
