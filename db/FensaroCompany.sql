@@ -5350,15 +5350,6 @@ CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
 )
 GO
 
-CREATE TABLE [dbo].[p_kosorat_estekhdam_show] (
-    [name_kosorat] nvarchar(200) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
-)
-GO
-
 CREATE TABLE [dbo].[p_max_sal_soderEydi] (
     [sale_sodor] nvarchar(50) NULL,
     [mahe_sodor] nvarchar(50) NULL,
@@ -5405,15 +5396,6 @@ CREATE TABLE [dbo].[p_max_salsodore_vam] (
     [sale_sodor] nvarchar(50) NULL,
     [mahe_sodor] nvarchar(50) NULL,
     [name_vam] nvarchar(150) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_mazaya_estekhdam_show] (
-    [name_mazaya] nvarchar(150) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
 )
 GO
 
@@ -5489,15 +5471,6 @@ CREATE TABLE [dbo].[p_sale_mali_show] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[p_taahodat_estekhdam_show] (
-    [name_taahodat] nvarchar(150) NULL,
-    [code_estekhdam] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL
 )
 GO
 
@@ -6295,6 +6268,11 @@ SELECT b.*,
 FROM dbo.[p_Ev_Ahkam_Sayer] AS b
 GO
 
+CREATE VIEW [dbo].[p_eydi_estekhdam_show] AS
+SELECT b.*
+FROM dbo.[p_Eydi_estekhdam_hesab] AS b
+GO
+
 CREATE VIEW [dbo].[p_jadvale_maliati_show] AS
 SELECT b.*,
        (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati]
@@ -6328,6 +6306,12 @@ SELECT b.*,
 FROM dbo.[p_khadamat_darmani] AS b
 GO
 
+CREATE VIEW [dbo].[p_kosorat_estekhdam_show] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [salmali]
+FROM dbo.[p_kosorat_estekhdam_hesab] AS b
+GO
+
 CREATE VIEW [dbo].[p_M_MamoriyatSandHogog] AS
 SELECT b.*,
        CAST(NULL AS char(10)) AS [code_a],
@@ -6359,10 +6343,21 @@ SELECT b.*
 FROM dbo.[p_M_Mohasebe_Moavage] AS b
 GO
 
+CREATE VIEW [dbo].[p_mazaya_estekhdam_show] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [salmali]
+FROM dbo.[p_mazaya_estekhdam_hesab] AS b
+GO
+
 CREATE VIEW [dbo].[p_poste_sazemani_datagrid_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [vahed_sazemani]
 FROM dbo.[p_poste_sazemani] AS b
+GO
+
+CREATE VIEW [dbo].[p_sanavat_estekhdam_show] AS
+SELECT b.*
+FROM dbo.[p_sanavat_estekhdam_hesab] AS b
 GO
 
 CREATE VIEW [dbo].[p_sazeman_show] AS
@@ -6392,6 +6387,17 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [name_h],
        CAST(NULL AS int) AS [salmali]
 FROM dbo.[p_shobe] AS b
+GO
+
+CREATE VIEW [dbo].[p_taahodat_estekhdam_show] AS
+SELECT b.*,
+       CAST(NULL AS int) AS [salmali]
+FROM dbo.[p_taahodat_estekhdam_hesab] AS b
+GO
+
+CREATE VIEW [dbo].[p_vam_estekhdam_show] AS
+SELECT b.*
+FROM dbo.[p_vam_estekhdam_hesab] AS b
 GO
 
 CREATE VIEW [dbo].[pardakht1_show] AS
@@ -6694,6 +6700,15 @@ SELECT b.code_h, b.name_t2, b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosa
        b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab, b.tadad_motamem, b.mab_motamem,
        b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
 FROM dbo.budje_pishnahadi_hazinejari_show AS b)
+GO
+
+-- Staff in service from @date_shoro to @dat_payan whose arrears (moavage) are computed
+-- (G_Frm_M_Mohasebe_moavage reads code_p, name_k, olaviat, code_estekhdam): personel_motabar_mahane
+-- over that period.
+CREATE FUNCTION [dbo].[personel_motabar_moavage] (@date_shoro char(10), @dat_payan char(10)) RETURNS table AS RETURN (
+SELECT t.code_p, t.name_k, t.olaviat, t.code_estekhdam, t.sh_hokm, t.name_p, t.family_p, t.date_ejra, t.date_sodor,
+       t.code_a, t.code_sh, t.code_b, t.code_da, t.code_dy
+FROM dbo.personel_motabar_mahane(@date_shoro, @dat_payan) AS t)
 GO
 
 CREATE  FUNCTION [dbo].[budje_pishnahadi_daramad_f_show](@code_sal_gabl int,@code_sal_magabl int,@sal int,@TagsimArgam int,@testmohasebe int ) RETURNS table as return (  SELECT     code_h_t2, name_t2, CASE WHEN mab_p_v_g_dore_gabl > ' 0'  or @testmohasebe ='0'  THEN mab_p_v_g_dore_gabl ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_dore_gabl , CASE WHEN mab_p_b_m_dore_gabl > ' 0' or @testmohasebe ='0'  THEN mab_p_b_m_dore_gabl ELSE (select mab_boje_m from budje_pishnahadi_daramad where  code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl  and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_b_m_dore_gabl , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_sa_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_sa_mabna_baravord , CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END AS mab_p_v_g_noh_mabna_baravord , CASE WHEN mab_p_v_g_sa_mabna_baravord > ' 0'  or @testmohasebe ='0' THEN mab_p_v_g_sa_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_magabl   and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END+ CASE WHEN mab_p_v_g_noh_mabna_baravord > ' 0' or @testmohasebe ='0'  THEN mab_p_v_g_noh_mabna_baravord ELSE (select case when round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) is not null then round((sum(mab_bas)-sum (mab_bad))/@TagsimArgam,0) else 0 end as a from sanad where ((noe<>'2' and noe<>'1') or noe is null) and code_a=a.code_a   and code_sh=a.code_sh  and code_b=a.code_b  and code_da=a.code_da and code_dy=a.code_dy  and salmali=@code_sal_gabl    and code_g=a.code_g  and code_k=a.code_k and code_m=a.code_m  and code_t=a.code_t  and code_t2=a.code_t2 ) END as sum_mab_p_v_g ,salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy , mab_boje_p, sahm_jari, mab_boje_m, sahm_jari_m, mab_boje_motamem, sahm_jarie_motamem FROM         dbo.budje_pishnahadi_daramad_show AS a)
