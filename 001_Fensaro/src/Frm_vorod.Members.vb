@@ -45,11 +45,17 @@ Partial Public Class Frm_vorod
         Catch ex As Exception
         End Try
         ' The company database: the default one (shercat.pishfarz), else the first.
-        Dim company As DataTable = objDbfunctions.FunQry_Sys(" select top 1 id, name, database_name from shercat order by pishfarz desc, id ", ClsFunction.DataType.DataTable)
+        Dim company As DataTable = objDbfunctions.FunQry_Sys(" select * from shercat order by id ", ClsFunction.DataType.DataTable)
         If company.Rows.Count > 0 Then
-            Dim db As String = Trim(company.Rows(0)("database_name").ToString)
-            modPublic.id_shercat = CInt(Val(company.Rows(0)("id").ToString))
-            set_data.name_shercat = Trim(company.Rows(0)("name").ToString)
+            Dim row As DataRow = company.Rows(0)
+            If company.Columns.Contains("pishfarz") Then
+                For Each r As DataRow In company.Rows
+                    If Val(r("pishfarz").ToString) <> 0 OrElse r("pishfarz").ToString = "True" Then row = r : Exit For
+                Next
+            End If
+            Dim db As String = Trim(row("database_name").ToString)
+            modPublic.id_shercat = CInt(Val(row("id").ToString))
+            set_data.name_shercat = Trim(row("name").ToString)
             set_data.databaseName = db
             set_data.constring = "server=" & sting1 & "; database=" & db & " ;" & login
             set_data.con.ConnectionString = set_data.constring

@@ -14,7 +14,7 @@ Partial Public Class Frm_vorod
             Exit Sub
         End If
         Dim dt As New DataTable
-        Dim cmd As New SqlClient.SqlCommand("select code, name, Flag from User_Sys where GFaal='0' and code=@code and ramze=@ramze", set_data.con_Sys)
+        Dim cmd As New SqlClient.SqlCommand("select * from User_Sys where GFaal='0' and code=@code and ramze=@ramze", set_data.con_Sys)
         cmd.Parameters.AddWithValue("@code", Val(t1.Text))
         cmd.Parameters.AddWithValue("@ramze", Encrypt.EncryptText(Trim(t3.Text), "alid"))
         Try
@@ -39,11 +39,14 @@ Partial Public Class Frm_vorod
         set_data.name_karbar = modPublic.user_name_sys
         set_data.code_karbar = code
         set_data.IdKarbar = CStr(code)
-        modPublic.FlagKarbar = CInt(Val(dt.Rows(0)("Flag").ToString)) + 1
+        If dt.Columns.Contains("Flag") Then modPublic.FlagKarbar = CInt(Val(dt.Rows(0)("Flag").ToString)) + 1 Else modPublic.FlagKarbar = 1
         Dim mark As New SqlClient.SqlCommand("update User_Sys set Flag=@flag where code=@code", set_data.con_Sys)
         mark.Parameters.AddWithValue("@flag", modPublic.FlagKarbar)
         mark.Parameters.AddWithValue("@code", code)
-        mark.ExecuteNonQuery()
+        Try
+            mark.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
 
         Frm_main.ToolStripStatusLabel19.Text = set_data.name_shercat
         Frm_main.ChekKarbar = True
