@@ -17,6 +17,7 @@ using Fensaro;
 using CrystalDecisions.Shared;
 using System.Net.Mail;
 using Miritor;
+using set_data = Fensaro.set_data;
 using ZXing;
 namespace Bravara
 {
@@ -111,7 +112,7 @@ namespace Bravara
 
             ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter();
             barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE;
-            IBarcodeWriter writer = barcodeWriter;
+            ZXing.BarcodeWriter writer = barcodeWriter;
             // The QR code encodes the online verification URL for this code_dy and Id, so the
             // printed certificate can be checked against the server copy.
             Bitmap bmp = (Bitmap)writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
@@ -274,7 +275,7 @@ namespace Bravara
             rep.SetDataSource(ds);
             // rep_set.seting is applied after SetDataSource and before the selection formula and
             // parameters are set.
-            rep_set.seting(rep);
+            calriro.rep_set.seting(rep);
 
             // Id is concatenated unquoted into the Crystal formula, so it must be numeric text, or
             // the formula fails when the report runs.
