@@ -20,6 +20,7 @@ PASS1="004_fensaro/src/fensaro.vbproj
 # Pass 2: full builds, against the others' reference assemblies, into bin/; with the stand-ins.
 PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
 004_fensaro/src/fensaro.vbproj
+001_Fensaro/src/Fensaro.vbproj
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
 009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
 003_SelbeTo/src/SelbeTo.vbproj

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
-    Private Sub آپدیتکددریافتدهیاریهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub آپدیتکددریافتدهیاریهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles آپدیتکددریافتدهیاریهاToolStripMenuItem.Click
         Dim dt_save As New DataTable
         dt_save = objDbfunctions.FunQry("select * from dehyari where sabt='1' ", DataType.DataTable)
         If dt_save.Rows.Count > 0 Then
@@ -48,7 +48,7 @@ Partial Public Class Frm_main
         End If
     End Sub
 
-    Private Sub ButtonX11_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX11_Click(sender As Object, e As EventArgs) Handles ButtonX11.Click
         Try
 
             Dim dt_sherkat As New DataTable

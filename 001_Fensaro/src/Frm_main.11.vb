@@ -11,7 +11,7 @@ Partial Public Class Frm_main
     ''' sh_sh to sh_pa inclusive gets a moror_dasta_chek row if it has none. For example, sh_sh 100
     ''' and sh_pa 149 checks 50 numbers.
     ''' </summary>
-    Private Sub آپدیتدستهچکToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub آپدیتدستهچکToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles آپدیتدستهچکToolStripMenuItem.Click
 
         Dim dtsetup As New DataTable
         Dim dts As New DataTable
@@ -125,11 +125,11 @@ Partial Public Class Frm_main
         Return dt
     End Function
 
-    Private Sub ماشینحسابToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ماشینحسابToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ماشینحسابToolStripMenuItem.Click
         Shell("calc.exe", AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub آپدیتحداقلحقوقToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub آپدیتحداقلحقوقToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles آپدیتحداقلحقوقToolStripMenuItem.Click
         If set_narmafzar.NoeMali = 3 Then
 
         End If
@@ -141,7 +141,7 @@ Partial Public Class Frm_main
     ''' code_k above 1, and also matches code_dy and code_da. For any other NoeMali value, only Bak
     ''' and the message run.
     ''' </summary>
-    Private Sub آپدیتشهرداریToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub آپدیتشهرداریToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles آپدیتشهرداریToolStripMenuItem.Click
         ' Bak is called before the first statement. Keep it ahead of every update and delete
         ' below.
         Bak()
@@ -339,7 +339,7 @@ Partial Public Class Frm_main
     ''' an error if no company is selected (id_shercat 0) or the company row with a non-empty
     ''' SystemKh is not found.
     ''' </summary>
-    Private Sub ButtonX13_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX13_Click(sender As Object, e As EventArgs) Handles ButtonX13.Click
 
         Dim fm As New Form
 
@@ -445,14 +445,14 @@ Partial Public Class Frm_main
         End Try
     End Sub
 
-    Private Sub ارسالبهسامانهدهیاریToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ارسالبهسامانهدهیاریToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ارسالبهسامانهدهیاریToolStripMenuItem.Click
         ' noe picks which upload SplashScreen11 performs, and it is set before ShowDialog. The
         ' other send items use 6 and 10.
         SplashScreen11.noe = 5
         SplashScreen11.ShowDialog()
     End Sub
 
-    Private Sub ارسالبهسامانهاردبیلToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ارسالبهسامانهاردبیلToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ارسالبهسامانهاردبیلToolStripMenuItem1.Click
         SplashScreen11.noe = 6
         SplashScreen11.ShowDialog()
 

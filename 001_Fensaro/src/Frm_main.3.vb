@@ -12,12 +12,12 @@ Partial Public Class Frm_main
 
 #Region "menu mali Shahrdari Fensaro3_demo"
 
-    Private Sub مديريتشرکتهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub مديريتشرکتهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مدیریتشرکتهاToolStripMenuItem.Click
         Frm_EP_Company1.ShowDialog()
         Frm_EP_Company1.Dispose()
     End Sub
 
-    Private Sub تعريفکاربرToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعريفکاربرToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفکاربرToolStripMenuItem1.Click, ToolStripMenuItem7.Click
         Frm_K_User.ShowDialog()
         Frm_K_User.Dispose()
         Frm_tarif_karbar_dabirkhane1.Dispose()
@@ -25,7 +25,7 @@ Partial Public Class Frm_main
         Frm_tarif_karbar_yekparche.Dispose()
     End Sub
 
-    Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دربارهماToolStripMenuItem.Click
         Frm_darbare.ShowDialog()
         Frm_darbare.Dispose()
     End Sub
@@ -220,7 +220,7 @@ Partial Public Class Frm_main
     ''' Opens the finance module directly for the chosen company, without choosing a council or
     ''' fiscal year.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click, BtnHesabShahr.Click
         Try
             ' Without calriro.exe in the buffer folder, the method returns silently.
             If Not System.IO.File.Exists(Frm_vorod.buffer & "\" & "calriro.exe") Then

@@ -77,7 +77,7 @@ Partial Public Class Frm_main
     ''' accounting tables, then clears FrmFlag. Any exception shows the access-error message.
     ''' Updates that already ran stay applied.
     ''' </summary>
-    Private Sub ToolStripMenuItem12_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripMenuItem12_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem12.Click
 
         Try
             payrol()

@@ -139,22 +139,22 @@ Partial Public Class Frm_main
 
         End Try
     End Sub
-    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
         bak()
 
     End Sub
 
-    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
         Frm_Restore.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         Frm_takheir_ramze_karbar.ShowDialog()
         ' Disposing the default instance makes the next reference create a fresh form.
         Frm_takheir_ramze_karbar.Dispose()
     End Sub
 
-    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHesabDeh.Click
 
         Try
             ' Combo index 3 forces NoeMali to 3, and the module opens only when NoeMali is 3. So
@@ -196,7 +196,7 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub تنظیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تنظیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تنظیماتToolStripMenuItem.Click
         If id_shercat = 0 Then
             ShowMessage(1, "لطفا شرکت مورد نظر را انتخاب نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -214,7 +214,7 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHogog.Click
 
         Try
             If Not File.Exists(Frm_vorod.buffer & "\Miritor.exe") Then
@@ -339,7 +339,7 @@ Partial Public Class Frm_main
             fensaro_secretariat.set_data.in_internet = False
         End If
     End Sub
-    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDabirkhane.Click
         Try
             Dim mySrt As String = Frm_vorod.buffer
             If File.Exists(Frm_vorod.buffer & "\fensaro_secretariat.exe") Then
@@ -378,7 +378,7 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub تنضیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تنضیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تنضیماتToolStripMenuItem.Click
         Frm_tanzimat.ShowDialog()
         Frm_tanzimat.Dispose()
     End Sub

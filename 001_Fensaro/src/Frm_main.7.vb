@@ -16,7 +16,7 @@ Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ButtonX5_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX5_Click(sender As Object, e As EventArgs) Handles BtnHesabSazman.Click
 
 
         Try
@@ -82,7 +82,7 @@ Partial Public Class Frm_main
         End Try
     End Sub
 
-    Private Sub ButtonX7_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX7_Click(sender As Object, e As EventArgs) Handles ButtonX7.Click
 
         Try
             If Not IO.File.Exists(Frm_vorod.buffer & "\calriro.exe") Then Exit Sub
@@ -234,7 +234,7 @@ Partial Public Class Frm_main
     End Sub
 
 
-    Private Sub ButtonX9_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX9_Click(sender As Object, e As EventArgs) Handles BtnModiriatDeh.Click
         Try
         Catch ex As Exception
 
@@ -377,7 +377,7 @@ Partial Public Class Frm_main
         End Try
     End Sub
 
-    Private Sub تهیهنسخهپشتیبانجزئیToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub تهیهنسخهپشتیبانجزئیToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تهیهنسخهپشتیبانجزئیToolStripMenuItem.Click
         Me.BakD()
     End Sub
 

@@ -10,7 +10,7 @@ Imports System
 Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim dt As New DataTable
         Dim dtfr_hslt As New DataTable
         ' Makes 999 copies of the code_s '1' voucher, one per code_s from 2 to 1000. Each copy has
@@ -155,12 +155,12 @@ Partial Public Class Frm_main
         Return value.ToString.Trim.Replace("'", "''")
     End Function
 
-    Private Sub تبدیلبودجهToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub تبدیلبودجهToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles تبدیلبودجهToolStripMenuItem.Click
         TabdilBodjeGadim()
 
     End Sub
 
-    Private Sub مازادکسریToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub مازادکسریToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles مازادکسریToolStripMenuItem.Click
         ' The order matters. Account 11 is removed and its pish_farz and sanad2 lines are moved to
         ' code_m 10 before code_h is set to '510010'. That way the moved lines also get the new
         ' code_h.
@@ -168,7 +168,7 @@ Partial Public Class Frm_main
         MessageBox.Show("Ok")
     End Sub
 
-    Private Sub ButtonX3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtonX3_Click(sender As System.Object, e As System.EventArgs) Handles ButtonGdeh1.Click
         Try
 
 
@@ -266,7 +266,7 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox2.TextChanged
 
     End Sub
 

@@ -12,7 +12,7 @@ Partial Public Class Frm_main
     ''' budget code in tafsili_hasab, then deletes three tafsili_hasab2 entries per year and inserts
     ''' six standard ones.
     ''' </summary>
-    Private Sub آپدیتکددهیاری96ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub آپدیتکددهیاری96ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles آپدیتکددهیاری96ToolStripMenuItem.Click
         Dim dtiz As New DataTable
         ' Every fiscal year whose start date begins with '1396' is picked. Column 0 ("code") is
         ' that year's salmali, and code_a, code_sh, code_b, code_da and code_dy are copied onto
@@ -259,7 +259,7 @@ Partial Public Class Frm_main
     ''' signed-in user. Every setting the module reads from calriro shared state is copied
     ''' before ShowDialog.
     ''' </summary>
-    Private Sub ButtonX6_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonX6_Click(sender As Object, e As EventArgs) Handles ButtonX6.Click
 
         Try
             ' If calriro.exe is not in the buffer folder, or NoeMali is not 5, the method

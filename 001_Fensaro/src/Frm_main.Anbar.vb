@@ -1,0 +1,13 @@
+' The warehouse and assets button (ButtonX2, "انبار و اموال") opens mivirel, which the main program
+' has no other code for: mivirel signs the user in on its own form, against the warehouse database.
+Partial Class Frm_main
+    Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX2.Click
+        If Not System.IO.File.Exists(Frm_vorod.buffer & "\mivirel.exe") Then Exit Sub
+        ' The warehouse database is the one the backups name FullBakup_mivirel.
+        If DatabaseNameAnbar = "" Then DatabaseNameAnbar = "mivirel"
+        Visible = False
+        Dim frm As New mivirel.Form_voroda
+        frm.ShowDialog()
+        Visible = True
+    End Sub
+End Class
