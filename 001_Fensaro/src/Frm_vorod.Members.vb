@@ -3,8 +3,6 @@ Partial Public Class Frm_vorod
     ''' <summary>The SQL Server instance every connection of the session names (setting.ini line 1 in network mode).</summary>
     Public sting1 As String = ""
 
-    ' The same declaration Frm_test_karbar uses: the volume serial the licence is bound to.
-    Private Declare Function GetVolumeInformation Lib "Kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Int32, ByRef lpVolumeSerialNumber As Int32, ByRef lpMaximumComponentLength As Int32, ByRef lpFileSystemFlags As Int32, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Int32) As Int32
 
     ''' <summary>
     ''' Single-user mode (setting.ini line 3 = 0): the instance SQLEXPRESS on this computer, with
