@@ -3,8 +3,6 @@ Partial Public Class Frm_vorod
     ''' <summary>The SQL Server instance every connection of the session names (setting.ini line 1 in network mode).</summary>
     Public sting1 As String = ""
 
-    ' The same declaration Frm_test_karbar uses: the volume serial the licence is bound to.
-    Private Declare Function GetVolumeInformation Lib "Kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Int32, ByRef lpVolumeSerialNumber As Int32, ByRef lpMaximumComponentLength As Int32, ByRef lpFileSystemFlags As Int32, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Int32) As Int32
 
     ''' <summary>
     ''' Single-user mode (setting.ini line 3 = 0): the instance SQLEXPRESS on this computer, with
@@ -45,11 +43,17 @@ Partial Public Class Frm_vorod
         Catch ex As Exception
         End Try
         ' The company database: the default one (shercat.pishfarz), else the first.
-        Dim company As DataTable = objDbfunctions.FunQry_Sys(" select top 1 id, name, database_name from shercat order by pishfarz desc, id ", ClsFunction.DataType.DataTable)
+        Dim company As DataTable = objDbfunctions.FunQry_Sys(" select * from shercat order by id ", ClsFunction.DataType.DataTable)
         If company.Rows.Count > 0 Then
-            Dim db As String = Trim(company.Rows(0)("database_name").ToString)
-            modPublic.id_shercat = CInt(Val(company.Rows(0)("id").ToString))
-            set_data.name_shercat = Trim(company.Rows(0)("name").ToString)
+            Dim row As DataRow = company.Rows(0)
+            If company.Columns.Contains("pishfarz") Then
+                For Each r As DataRow In company.Rows
+                    If Val(r("pishfarz").ToString) <> 0 OrElse r("pishfarz").ToString = "True" Then row = r : Exit For
+                Next
+            End If
+            Dim db As String = Trim(row("database_name").ToString)
+            modPublic.id_shercat = CInt(Val(row("id").ToString))
+            set_data.name_shercat = Trim(row("name").ToString)
             set_data.databaseName = db
             set_data.constring = "server=" & sting1 & "; database=" & db & " ;" & login
             set_data.con.ConnectionString = set_data.constring
