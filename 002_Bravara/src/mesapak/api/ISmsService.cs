@@ -13,7 +13,7 @@ namespace Bravara.mesapak.api {
 
         public ISmsService() {
             this.Url = System.Configuration.ConfigurationManager.AppSettings["Bravara.mesapak.api.ISmsService"]
-                ?? "http://127.0.0.1/SmsService.svc";
+                ?? "http://127.0.0.1:8085/SmsService.svc";
         }
 
         [SoapDocumentMethod("http://sapack.ir/ISmsService/SendMessage", RequestNamespace = "http://sapack.ir",

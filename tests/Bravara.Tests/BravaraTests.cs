@@ -1,0 +1,196 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Bravara;
+using Xunit;
+
+// Bravara's jobs through its own code, against the SQL Server stand-in that the test run starts
+// (build.sh) and the SMS stand-in the SMS test starts.
+public class BravaraTests
+{
+    const string Company = "server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= ";
+
+    // The other parts (Fensaro, calriro, Miritor) sit in the suite's bin/, as at a real start.
+    static BravaraTests()
+    {
+        string dir = AppDomain.CurrentDomain.BaseDirectory;
+        while (dir != null && !File.Exists(Path.Combine(dir, "build.sh"))) dir = Path.GetDirectoryName(dir);
+        string bin = Path.Combine(dir ?? ".", "bin");
+        AppDomain.CurrentDomain.AssemblyResolve += (s, e) =>
+        {
+            string name = new AssemblyName(e.Name).Name;
+            foreach (string ext in new[] { ".exe", ".dll" })
+                if (File.Exists(Path.Combine(bin, name + ext))) return Assembly.LoadFrom(Path.Combine(bin, name + ext));
+            return null;
+        };
+    }
+
+    // As Fensaro's sign-in and village choice leave it.
+    static void SignIn(string codeDy)
+    {
+        ClsFunction.con = new SqlConnection(Company);
+        ClsFunction.code_dy = codeDy;
+        ClsFunction.IdSalmali = "1";
+        ClsFunction.IdKarbar = "1";
+    }
+
+    // --- jobs on the rules and calculations ---
+
+    [Fact]
+    public void GridIsExportedToExcelWithItsVisibleColumns()
+    {
+        var grid = new Janus.Windows.GridEX.GridEX();
+        var form = new Form();
+        form.Controls.Add(grid);
+        form.Show();
+        var dt = new DataTable();
+        dt.Columns.Add("Id"); dt.Columns.Add("Name"); dt.Columns.Add("Hidden");
+        dt.Rows.Add("1", "علی", "x"); dt.Rows.Add("2", "رضا", "y");
+        grid.DataSource = dt;
+        grid.RetrieveStructure();
+        grid.RootTable.Columns["Name"].Caption = "نام";
+        grid.RootTable.Columns["Hidden"].Visible = false;
+        string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") + ".xlsx");
+
+        DataSet ds = ClsFunction.GetDataSetFromJanusGridEx(grid, "");
+        Assert.Equal(new[] { "Id", "نام" }, ds.Tables[0].Columns.Cast<DataColumn>().Select(c => c.ColumnName).ToArray());
+        Assert.Equal(2, ds.Tables[0].Rows.Count);
+        Assert.True(CreateExcelFile.CreateExcelDocument(ds, file));
+        form.Close();
+
+        using (var fs = File.OpenRead(file))
+        {
+            var sheet = new NPOI.XSSF.UserModel.XSSFWorkbook(fs).GetSheetAt(0);
+            Assert.Equal("نام", sheet.GetRow(0).GetCell(1).StringCellValue);
+            Assert.Equal("رضا", sheet.GetRow(2).GetCell(1).StringCellValue);
+            Assert.Null(sheet.GetRow(0).GetCell(2));
+        }
+    }
+
+    [Fact]
+    public void SmsIsSentThroughTheWebServiceOnThisMachine()
+    {
+        string record = Path.GetTempFileName();
+        using (var service = new SmsServiceStandIn.SmsService(18085, record))
+        {
+            var client = new Bravara.mesapak.api.ISmsService { Url = service.Url };
+            string[] ids = client.SendMessage("user", "pass", "3000", new[] { "09120000001", "12" }, "قبض عوارض لغو=11", 1);
+            Assert.True(ids[0].Length >= 4);   // the program's rule: a shorter answer is a failure
+            Assert.True(ids[1].Length < 4);
+            string[] refused = client.SendMessage("", "", "3000", new[] { "09120000001" }, "x", 1);
+            Assert.True(refused[0].Length < 4);
+        }
+        string[] lines = File.ReadAllLines(record);
+        Assert.Single(lines);
+        Assert.Equal(new[] { "3000", "09120000001", "قبض عوارض لغو=11" }, lines[0].Split('\t').Skip(1).ToArray());
+    }
+
+    // --- jobs against the database ---
+
+    [Fact]
+    public void StartUpgradeCreatesTheLevyTablesAndSeedsTheProvinceLevies()
+    {
+        SignIn("04/01/01/01/01");
+        ClassCreatData.CreatData();
+
+        DataTable kinds = ClsFunction.FunQry(false, "select Id from Table_ER_ZarayebList order by cast(Id as int)");
+        Assert.Contains("18", kinds.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim()));
+        Assert.Equal(1, ClsFunction.FunQry(false, "select column_name from INFORMATION_SCHEMA.COLUMNS where column_name='Ebtal' and table_name='H_Table_Parvane'").Rows.Count);
+        Assert.Equal(0, ClsFunction.FunQry(false, "select * from H_Table_Jalase").Rows.Count);
+        // A second start finds the marker and adds nothing.
+        int rows = ClsFunction.FunQry(false, "select * from Table_ER_ZarayebList").Rows.Count;
+        ClassCreatData.CreatData();
+        Assert.Equal(rows, ClsFunction.FunQry(false, "select * from Table_ER_ZarayebList").Rows.Count);
+    }
+
+    [Fact]
+    public void NewRecordIdsFollowTheVillagesOwnRows()
+    {
+        SignIn("01/02/03/04/05");
+        ClsFunction.FunQry(false, "insert into Table_EP_Tarif (Id, FormName, Name, code_dy) values ('7', N'test', N'a', '01/02/03/04/05')");
+        ClsFunction.FunQry(false, "insert into Table_EP_Tarif (Id, FormName, Name, code_dy) values ('40', N'test', N'b', '09/09/09/09/09')");
+        Assert.Equal("8", ClsFunction.MaxId("Table_EP_Tarif", ""));
+        Assert.Equal("41", ClsFunction.MaxIdBedomDeh("Table_EP_Tarif", ""));
+        Assert.Equal("12", ClsFunction.MaxId("Table_EP_Tarif", " 12 "));
+        ClsFunction.FunQry(false, "delete from Table_EP_Tarif where FormName=N'test'");
+    }
+
+    // --- the rules the jobs rest on ---
+
+    [Fact]
+    public void FailingStatementGivesAnEmptyTable()
+    {
+        SignIn("01/02/03/04/05");
+        Assert.Equal(0, ClsFunction.FunQry(false, "alter table NoSuchTable add x int").Rows.Count);
+    }
+
+    [Theory]
+    [InlineData("0499370899", true)]
+    [InlineData("0499370898", false)]
+    [InlineData("1111111111", false)]
+    [InlineData("049937089", false)]
+    public void NationalCodeCheckDigit(string code, bool valid)
+    {
+        Assert.Equal(valid, Validations.IsValidNationalCode(code));
+    }
+
+    [Fact]
+    public void ShamsiDatesAreCheckedAndConverted()
+    {
+        Assert.Equal("1403/01/01", ClsFunction.MiladiToShamsi("2024", "3", "20"));
+        Assert.Equal("2024/03/20", ClsFunction.ShamsiTomiladi("1403/01/01"));
+        Assert.True(ClsFunction.SehatDate("1403/12/30"));   // 1403 is a leap year
+        Assert.False(ClsFunction.IsDate("1402/12/30"));
+        Assert.False(ClsFunction.SehatDate("1403/1/1"));
+        Assert.Equal("", ClsFunction.ShamsiTomiladi("1403/13/01"));
+    }
+
+    [Fact]
+    public void LevyMonthSharesCountTheDaysOfTheShamsiMonth()
+    {
+        Assert.Equal(1.0, ClsFunction.GetMonthShoro(1, 1, "1403"));
+        Assert.Equal(1.0 / 31, ClsFunction.GetMonthPayan(1, 1, "1403"), 6);
+        Assert.Equal(1.0 / 30, ClsFunction.GetMonthShoro(12, 30, "1403"), 6);
+    }
+
+    [Fact]
+    public void ArabicLettersAreWrittenAsPersianInSearches()
+    {
+        Assert.Equal("علی کریمی", ClsFunction.toPersianSQL("علي كريمي"));
+    }
+
+    // --- the main window, opened as calriro's village form opens it ---
+
+    static void CloseDialogs()
+    {
+        var timer = new Timer { Interval = 300 };
+        timer.Tick += (s, e) =>
+        {
+            foreach (var f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) f.Close();
+        };
+        timer.Start();
+    }
+
+    // Classfrm's first touch makes every window of the program, among them calriro's and Miritor's;
+    // until those parts build fully (pass 2) their assemblies are not in bin/.
+    [Fact(Skip = "needs calriro.exe, Miritor.exe and Fensaro.exe fully built in bin/")]
+    public void MainWindowOpensForTheChosenVillageAndYear()
+    {
+        SignIn("01/02/03/04/05");
+        ClsFunction.Name_dy = "دهیاری آزمون";
+        ClsFunction.IdSalmali = "1";
+        ClsFunction.NameSalmali = "1403";
+        ClsFunction.frmShow = true;
+        CloseDialogs();
+        Frm_main1 main = Classfrm.SForm_main1;
+        Classfrm.DehyariName = ClsFunction.Name_dy;
+        main.Show();
+        Application.DoEvents();
+        Assert.True(main.Visible);
+        main.Close();
+    }
+}
