@@ -184,7 +184,7 @@ public class BravaraTests
         ClsFunction.Name_dy = "دهیاری آزمون";
         ClsFunction.IdSalmali = "1";
         ClsFunction.NameSalmali = "1403";
-        ClsFunction.frmShow = true;
+        ClsFunction.frmShow = false;   // no tab open yet
         CloseDialogs();
         Frm_main1 main = Classfrm.SForm_main1;
         Classfrm.DehyariName = ClsFunction.Name_dy;
