@@ -4,7 +4,6 @@ Imports DevComponents.DotNetBar.Controls
 Imports Janus.Windows.GridEX.EditControls
 Imports System.Data
 Imports Janus.Windows.GridEX
-Imports System.String
 ''' <summary>
 ''' Lets the user pick the accounts a report covers. GridEX1 lists accounts with Sabt='0'
 ''' (available) and GridEX2 lists those with Sabt='1' (chosen). Moving an account is only a Sabt
