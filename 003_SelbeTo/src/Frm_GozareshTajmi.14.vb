@@ -290,12 +290,12 @@ Partial Public Class Frm_GozareshTajmi
     End Sub
     Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            TextboxX_fensaroAll1.Focus()
+            TextboxX_chekadAll1.Focus()
 
         End If
     End Sub
 
-    Private Sub TextboxX_fensaroAll1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll1.KeyDown
+    Private Sub TextboxX_chekadAll1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll1.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox1.Focus()
         End If
@@ -304,11 +304,11 @@ Partial Public Class Frm_GozareshTajmi
             Form_entakhab_hasab1.ShowDialog()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            ' Moving on depends on TextboxX_fensaroAll2, not on this box. When it is empty, the
+            ' Moving on depends on TextboxX_chekadAll2, not on this box. When it is empty, the
             ' picker reopens and Exit Sub keeps focus from moving.
-            If TextboxX_fensaroAll2.Text.Trim = "" Then
+            If TextboxX_chekadAll2.Text.Trim = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll1.Focus()
+                TextboxX_chekadAll1.Focus()
                 Form_entakhab_hasab1.ShowDialog()
                 Exit Sub
             Else
@@ -321,7 +321,7 @@ Partial Public Class Frm_GozareshTajmi
 
     Private Sub tb1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tb1.KeyDown
         If e.KeyCode = Keys.Up Then
-            TextboxX_fensaroAll1.Focus()
+            TextboxX_chekadAll1.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
 
@@ -365,20 +365,20 @@ Partial Public Class Frm_GozareshTajmi
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' The account code and name belong to the previous ComboBox1 choice, so both are cleared
         ' together.
-        TextboxX_fensaroAll1.Clear()
-        TextboxX_fensaroAll2.Clear()
+        TextboxX_chekadAll1.Clear()
+        TextboxX_chekadAll2.Clear()
 
     End Sub
 
-    Private Sub TextboxX_fensaroAll4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll4.KeyDown
+    Private Sub TextboxX_chekadAll4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_chekadAll4.KeyDown
         If e.KeyCode = Keys.F1 Then
             Form_entakhab_hasab1.ShowDialog()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            ' Unlike TextboxX_fensaroAll1, this check looks at the box itself.
-            If TextboxX_fensaroAll4.Text.Trim = "" Then
+            ' Unlike TextboxX_chekadAll1, this check looks at the box itself.
+            If TextboxX_chekadAll4.Text.Trim = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX_fensaroAll4.Focus()
+                TextboxX_chekadAll4.Focus()
                 Form_entakhab_hasab1.ShowDialog()
                 Exit Sub
             Else
@@ -393,8 +393,8 @@ Partial Public Class Frm_GozareshTajmi
 
     Private Sub c3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c3.SelectedIndexChanged
         ' The account fields belong to the previous c3 choice, so both are cleared together.
-        TextboxX_fensaroAll4.Clear()
-        TextboxX_fensaroAll3.Clear()
+        TextboxX_chekadAll4.Clear()
+        TextboxX_chekadAll3.Clear()
 
     End Sub
 

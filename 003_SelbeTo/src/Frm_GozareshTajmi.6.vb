@@ -10,9 +10,9 @@ Partial Public Class Frm_GozareshTajmi
 #Region "Method"
 #Region "Print"
     Private Sub PrintAmar()
-        If TextboxX_fensaroAll3.Text.Trim = "" Then
+        If TextboxX_chekadAll3.Text.Trim = "" Then
             Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextboxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
             Exit Sub
         End If
         Dim TableResult As New DataTable
@@ -169,7 +169,7 @@ Partial Public Class Frm_GozareshTajmi
         rep.SetDataSource(TableResult)
         rep_set.seting(rep)
         chap_samat = False
-        rep.SetParameterValue("hesab", Trim(TextboxX_fensaroAll3.Text.Trim) & " - " + Trim(TextboxX_fensaroAll4.Text.Trim))
+        rep.SetParameterValue("hesab", Trim(TextboxX_chekadAll3.Text.Trim) & " - " + Trim(TextboxX_chekadAll4.Text.Trim))
         rep.SetParameterValue("date", Trim(set_data.date_roze))
 
         rep.SetParameterValue("code_g", code_ga)

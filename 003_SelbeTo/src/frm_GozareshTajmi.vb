@@ -37,10 +37,6 @@ Partial Public Class Frm_GozareshTajmi
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TextboxX_fensaroAll2 As fensaro.TextboxX_fensaroAll
-    Friend WithEvents TextboxX_fensaroAll1 As fensaro.TextboxX_fensaroAll
-    Friend WithEvents TextboxX_fensaroAll3 As fensaro.TextboxX_fensaroAll
-    Friend WithEvents TextboxX_fensaroAll4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
