@@ -74,6 +74,7 @@ public sealed partial class Engine
     SqliteCommand Cmd(string sql)
     {
         var c = Conn.CreateCommand();
+        if (ctes.Count > 0) sql = "WITH " + string.Join(", ", ctes.Select(x => $"{Q(x.name)} AS ({x.sql})")) + " " + sql;
         c.CommandText = sql;
         foreach (var v in UsedVars)
             if (Vars.TryGetValue(v, out var var)) c.Parameters.AddWithValue(ParamName(v), var.Value ?? DBNull.Value);
@@ -157,7 +158,8 @@ public sealed partial class Engine
     // ------------------------------------------------------------ statements
     void RunStatement(TSqlStatement st)
     {
-        UsedVars.Clear();
+        UsedVars.Clear(); ctes.Clear(); cteCols.Clear(); localCtes.Clear(); stmtAttached.Clear();
+        if (st is StatementWithCtesAndXmlNamespaces sw) DeclareCtes(sw.WithCtesAndXmlNamespaces);
         LastAssignments = null;
         if (Srv.Verbose) Console.Error.WriteLine($"[{Spid}] {st.GetType().Name}: {Frag(st).Replace('\n', ' ')}");
         if (FmtOnly && st is InsertStatement or UpdateStatement or DeleteStatement or CreateTableStatement or DropTableStatement or AlterTableStatement) { Done(0xC1, 0, false); return; }
@@ -230,7 +232,8 @@ public sealed partial class Engine
             case DropViewStatement dv2: DropModules(dv2.Objects, dv2.IsIfExists, "view"); return;
             case DropProcedureStatement dp: DropModules(dp.Objects, dp.IsIfExists, "procedure"); return;
             case DropFunctionStatement df: DropModules(df.Objects, df.IsIfExists, "function"); return;
-            case CreateIndexStatement: case DropIndexStatement: case AlterIndexStatement: case CreateStatisticsStatement: case UpdateStatisticsStatement: return;
+            case CreateIndexStatement ci: CreateIndex(ci); return;
+            case DropIndexStatement: case AlterIndexStatement: case CreateStatisticsStatement: case UpdateStatisticsStatement: return;
             case TriggerStatementBody: case DropTriggerStatement: case EnableDisableTriggerStatement: return;
             case ExecuteStatement ex: Execute(ex.ExecuteSpecification); return;
             case DbccStatement db: Dbcc(db); return;
@@ -645,19 +648,27 @@ public sealed partial class Engine
             bool hasRows = Server.Scalar(Conn, $"SELECT 1 FROM {t.Schema}.{Q(t.Name)} LIMIT 1") != null;
             if (c.NotNull && c.Default == null && !ident && hasRows)
                 throw new SqlError(4901, 16, $"ALTER TABLE only allows columns to be added that can contain nulls, or have a DEFAULT definition specified, or the column being added is an identity or timestamp column, or alternatively if none of the previous conditions are satisfied the table must be empty to allow addition of this column. Column '{c.Name}' cannot be added to non-empty table '{t.Name}' because it does not satisfy these conditions.");
+            bool withValues = cd.DefaultConstraint?.WithValues == true || cd.Constraints.OfType<DefaultConstraintDefinition>().Any(d => d.WithValues);
+            bool added = false;
             if (!ident && c.Pk == 0 && (!c.NotNull || c.Default != null))
             {
-                Server.Exec(Conn, $"ALTER TABLE {t.Schema}.{Q(t.Name)} ADD COLUMN {Catalog.ColumnSql(c, false)}");
-                bool withValues = Frag(aa).Contains("WITH VALUES", StringComparison.OrdinalIgnoreCase);
-                if (!c.NotNull && c.Default != null && !withValues && hasRows) Server.Exec(Conn, $"UPDATE {t.Schema}.{Q(t.Name)} SET {Q(c.Name)} = NULL");
+                try
+                {
+                    Server.Exec(Conn, $"ALTER TABLE {t.Schema}.{Q(t.Name)} ADD COLUMN {Catalog.ColumnSql(c, false)}");
+                    if (!c.NotNull && c.Default != null && !withValues && hasRows) Server.Exec(Conn, $"UPDATE {t.Schema}.{Q(t.Name)} SET {Q(c.Name)} = NULL");
+                    added = true;
+                }
+                catch (SqliteException ex) when (ex.Message.Contains("non-constant default")) { } // rebuilt below
             }
-            else
+            if (!added)
             {
                 var ncols = t.Cols.Select(x => x.Clone()).ToList(); ncols.Add(c);
                 var t2 = new TableInfo { Schema = t.Schema, Name = t.Name, Cols = t.Cols, IdentityCol = ident ? c.Name : t.IdentityCol, Seed = ident ? seed : t.Seed, Incr = ident ? incr : t.Incr };
                 if (ident) Server.Exec(Conn, $"INSERT OR REPLACE INTO {t.Schema}.__identity(tbl,col,seed,incr,last) VALUES(@t,@c,@s,@i,@l)", ("@t", t.Name), ("@c", c.Name), ("@s", seed), ("@i", incr), ("@l", seed - incr));
                 var copy = SameCols(t);
                 if (ident) copy[c.Name] = $"{seed} + (row_number() OVER () - 1) * {incr}";
+                else if (c.Default != null && (c.NotNull || withValues)) copy[c.Name] = c.Default;
+                else copy[c.Name] = "NULL";
                 Catalog.Rebuild(Conn, t2, ncols, copy);
                 if (ident) Server.Exec(Conn, $"UPDATE {t.Schema}.__identity SET last = coalesce((SELECT max({Q(c.Name)}) FROM {t.Schema}.{Q(t.Name)}), seed - incr) WHERE tbl=@t", ("@t", t.Name));
             }
@@ -707,7 +718,7 @@ public sealed partial class Engine
         var copy = SameCols(t);
         if (c.Type.IsInteger) copy[c.Name] = $"__toint({Q(c.Name)})";
         else if (c.Type.IsDecimal) copy[c.Name] = $"__todec({Q(c.Name)}, {c.Type.Scale})";
-        else if (c.Type.IsString && c.Type.Length > 0) copy[c.Name] = $"__tostr({Q(c.Name)}, 0, 0, -1)";
+        else if (c.Type.IsString && c.Type.Length > 0) copy[c.Name] = $"__fit(__tostr({Q(c.Name)}, 0, 0, -1), {c.Type.Length}, {(c.Type.Name is "char" or "nchar" ? 1 : 0)})";
         try { Catalog.Rebuild(Conn, t, ncols, copy); } catch (SqliteException ex) { throw Map(ex); }
         Bump();
         Done(0, 0, false);
@@ -757,6 +768,19 @@ public sealed partial class Engine
             try { Server.Exec(Conn, $"DELETE FROM {o.Schema}.__identity WHERE tbl=@t", ("@t", o.Table.Name)); } catch (SqliteException) { }
             Bump();
         }
+        Done(0, 0, false);
+    }
+
+    /// <summary>CREATE INDEX: kept as a SQLite index (names are per table in SQL Server, per file in SQLite).</summary>
+    void CreateIndex(CreateIndexStatement ci)
+    {
+        var o = ResolveObject(ci.OnName);
+        if (o.Kind != ObjKind.Table) throw new SqlError(1088, 16, $"Cannot find the object \"{ObjText(ci.OnName)}\" because it does not exist or you do not have permissions.");
+        var cols = ci.Columns.Select(c => c.Column.MultiPartIdentifier.Identifiers.Last().Value).ToList();
+        foreach (var c in cols) if (o.Table.Col(c) == null) throw new SqlError(1911, 16, $"Column name '{c}' does not exist in the target table or view.");
+        var name = "__ix_" + o.Table.Name + "_" + ci.Name.Value;
+        try { Server.Exec(Conn, $"CREATE {(ci.Unique ? "UNIQUE " : "")}INDEX IF NOT EXISTS {o.Schema}.{Q(name)} ON {Q(o.Table.Name)} ({string.Join(", ", cols.Select(Q))})"); }
+        catch (SqliteException ex) { throw Map(ex); }
         Done(0, 0, false);
     }
 
@@ -1049,7 +1073,7 @@ public sealed partial class Engine
                 SendQuery(CatalogRows("databases", out var dc), dc); return true;
             case "sp_tables":
                 SendQuery(CatalogRows("is_tables", out var tc), tc); return true;
-            case "sp_configure": case "sp_dboption": case "sp_addextendedproperty": case "sp_updatestats": case "sp_changedbowner": case "sp_addlogin": case "sp_adduser": case "sp_grantdbaccess": case "sp_addsrvrolemember": case "sp_addrolemember": case "sp_defaultdb": case "sp_password": case "sp_reset_connection": case "sp_unprepare":
+            case "sp_refreshview": case "sp_recompile": case "sp_lock": case "sp_who": case "sp_who2": case "sp_configure": case "sp_dboption": case "sp_addextendedproperty": case "sp_updatestats": case "sp_changedbowner": case "sp_addlogin": case "sp_adduser": case "sp_grantdbaccess": case "sp_addsrvrolemember": case "sp_addrolemember": case "sp_defaultdb": case "sp_password": case "sp_reset_connection": case "sp_unprepare":
                 return true;
         }
         return false;

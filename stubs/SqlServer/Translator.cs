@@ -24,6 +24,29 @@ public sealed partial class Engine
     // the database whose unqualified names are being resolved (changes inside a view of another db)
     string ctxDb;
     public HashSet<string> UsedVars = new(StringComparer.OrdinalIgnoreCase);
+    List<(string name, string sql)> ctes = new();
+    readonly Dictionary<string, (string key, List<Column> cols)> localCtes = new(StringComparer.OrdinalIgnoreCase);
+
+    /// <summary>WITH name AS (query) before a statement: each becomes a WITH entry of the SQLite statement.</summary>
+    void DeclareCtes(WithCtesAndXmlNamespaces w)
+    {
+        if (w?.CommonTableExpressions == null) return;
+        foreach (var cte in w.CommonTableExpressions)
+        {
+            var name = cte.ExpressionName.Value;
+            var sql = TQuery(cte.QueryExpression, null, out var cols);
+            if (cte.Columns?.Count > 0)
+            {
+                var names = cte.Columns.Select(c => c.Value).ToList();
+                sql = "SELECT " + string.Join(", ", cols.Select((c, i) => $"__w.{Q(ColAlias(c, i))} AS {Q(names[i])}")) + $" FROM ({sql}) AS __w";
+                cols = cols.Select((c, i) => new Column(names[i], c.Type, c.Nullable)).ToList();
+            }
+            var key = "__cte_" + name.ToLowerInvariant();
+            ctes.Add((key, sql));
+            localCtes[name] = (key, cols);
+        }
+    }
+    Dictionary<string, List<Column>> cteCols = new(StringComparer.OrdinalIgnoreCase);
 
     // ------------------------------------------------------------ queries
     public string TQuery(QueryExpression q, Scope parent, out List<Column> cols)
@@ -74,9 +97,9 @@ public sealed partial class Engine
         {
             var n = cr.MultiPartIdentifier.Identifiers.Last().Value;
             int i = cols.FindIndex(c => c.Name.Equals(n, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0) return (i + 1) + dir;
+            if (i >= 0) return (i + 1) + (cols[i].Type.IsString ? " COLLATE TSQL" : "") + dir;
         }
-        if (o.Expression is IntegerLiteral il) return il.Value + dir;
+        if (o.Expression is IntegerLiteral il && int.TryParse(il.Value, out var k) && k >= 1 && k <= cols.Count) return k + (cols[k - 1].Type.IsString ? " COLLATE TSQL" : "") + dir;
         return "1" + dir;
     }
 
@@ -135,7 +158,7 @@ public sealed partial class Engine
         if (from != null) sb.Append(" FROM ").Append(from);
         if (qs.WhereClause?.SearchCondition != null) sb.Append(" WHERE ").Append(TBool(qs.WhereClause.SearchCondition, scope));
         if (qs.GroupByClause != null)
-            sb.Append(" GROUP BY ").Append(string.Join(", ", qs.GroupByClause.GroupingSpecifications.Select(g => g is ExpressionGroupingSpecification eg ? TExpr(eg.Expression, scope, out _) : throw new SqlError(102, 15, "Unsupported GROUP BY"))));
+            sb.Append(" GROUP BY ").Append(string.Join(", ", qs.GroupByClause.GroupingSpecifications.Select(g => g is ExpressionGroupingSpecification eg ? GroupItem(eg.Expression, scope) : throw new SqlError(102, 15, "Unsupported GROUP BY"))));
         if (qs.HavingClause?.SearchCondition != null) { scope.Outputs = cols; sb.Append(" HAVING ").Append(TBool(qs.HavingClause.SearchCondition, scope)); }
         if (order != null)
         {
@@ -157,23 +180,30 @@ public sealed partial class Engine
     string BuildCountSource(string from, QuerySpecification qs, Scope scope)
         => "SELECT 1" + (from != null ? " FROM " + from : "") + (qs.WhereClause?.SearchCondition != null ? " WHERE " + TBool(qs.WhereClause.SearchCondition, scope) : "");
 
+    string GroupItem(ScalarExpression e, Scope scope)
+    {
+        var sql = TExpr(e, scope, out var t);
+        return t.IsString && e is not ColumnReferenceExpression ? sql + " COLLATE TSQL" : sql;
+    }
+
     string OrderItem(ExpressionWithSortOrder o, Scope scope, List<Column> cols)
     {
         string dir = o.SortOrder == SortOrder.Descending ? " DESC" : "";
-        if (o.Expression is IntegerLiteral il) return il.Value + dir;
+        string Pos(int i) => (i + 1) + (i < cols.Count && cols[i].Type.IsString ? " COLLATE TSQL" : "") + dir;
+        if (o.Expression is IntegerLiteral il && int.TryParse(il.Value, out var k)) return Pos(k - 1);
         if (o.Expression is ColumnReferenceExpression cr && cr.MultiPartIdentifier?.Count == 1)
         {
             var n = cr.MultiPartIdentifier.Identifiers[0].Value;
             int i = cols.FindIndex(c => c.Name.Equals(n, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0 && FindCol(cr, scope) == null) return (i + 1) + dir;
+            if (i >= 0 && FindCol(cr, scope) == null) return Pos(i);
         }
         if (o.Expression is StringLiteral sl)
         {
             int i = cols.FindIndex(c => c.Name.Equals(sl.Value, StringComparison.OrdinalIgnoreCase));
-            if (i >= 0) return (i + 1) + dir;
+            if (i >= 0) return Pos(i);
         }
         var sql = TExpr(o.Expression, scope, out var t);
-        return sql + dir;
+        return sql + (t.IsString ? " COLLATE TSQL" : "") + dir;
     }
 
     // ------------------------------------------------------------ FROM
@@ -181,6 +211,13 @@ public sealed partial class Engine
     {
         switch (tr)
         {
+            case NamedTableReference nt when nt.SchemaObject.Identifiers.Count == 1 && localCtes.ContainsKey(nt.SchemaObject.BaseIdentifier.Value):
+                {
+                    var (key, ccols) = localCtes[nt.SchemaObject.BaseIdentifier.Value];
+                    var alias = nt.Alias?.Value ?? nt.SchemaObject.BaseIdentifier.Value;
+                    scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? alias : null, BaseName = alias, Cols = ccols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList() });
+                    return $"{Q(key)} AS {Q(alias)}";
+                }
             case NamedTableReference nt:
                 {
                     var obj = ResolveObject(nt.SchemaObject);
@@ -192,9 +229,17 @@ public sealed partial class Engine
                             return $"{obj.Schema}.{Q(obj.Table.Name)} AS {Q(alias)}";
                         case ObjKind.View:
                             {
-                                var sql = ExpandView(obj, out var cols);
+                                // each view becomes one WITH entry of the statement, so a view used in several
+                                // places (correlated subqueries too) is computed once
+                                var key = ("__v_" + (obj.Db ?? Db) + "_" + obj.Name).ToLowerInvariant();
+                                if (!cteCols.TryGetValue(key, out var cols))
+                                {
+                                    var sql = ExpandView(obj, out cols);
+                                    ctes.Add((key, sql)); cteCols[key] = cols;
+                                }
+                                cols = cols.Select(c => new Column(c.Name, c.Type, c.Nullable)).ToList();
                                 scope.Srcs.Add(new Src { Alias = alias, TableName = nt.Alias == null ? obj.Name : null, BaseName = obj.Name, Cols = cols });
-                                return $"({sql}) AS {Q(alias)}";
+                                return $"{Q(key)} AS {Q(alias)}";
                             }
                         case ObjKind.Catalog:
                             {
@@ -230,11 +275,9 @@ public sealed partial class Engine
                     var sql = TQuery(qd.QueryExpression, scope.Parent, out var cols);
                     if (qd.Columns != null && qd.Columns.Count > 0)
                     {
+                        // (query) AS t(a, b): rename through a wrapping select
                         var names = qd.Columns.Select(c => c.Value).ToList();
-                        sql = $"SELECT * FROM ({sql}) AS __d";
-                        // rename through a wrapping select
-                        var inner = TQuery(qd.QueryExpression, scope.Parent, out cols);
-                        var parts = new List<string>();
+                        var inner = sql;
                         sql = "SELECT " + string.Join(", ", cols.Select((c, i) => $"{Q("__d")}.{Q(ColAlias(c, i))} AS {Q(names[i])}")) + $" FROM ({inner}) AS __d";
                         cols = cols.Select((c, i) => new Column(names[i], c.Type, c.Nullable)).ToList();
                     }
@@ -720,6 +763,26 @@ public sealed partial class Engine
     string TFunction(FunctionCall fc, Scope s, out SqlType t)
     {
         var name = fc.FunctionName.Value.ToLowerInvariant();
+        if (fc.CallTarget is MultiPartIdentifierCallTarget ct)
+        {
+            // user scalar function dbo.f(...): a body that is one RETURN expression is put in place
+            var ids = ct.MultiPartIdentifier.Identifiers.Select(i => i.Value).ToList();
+            var obj = ResolveParts(ids.Count >= 2 ? ids[^2] : null, ids[^1], fc.FunctionName.Value);
+            if (obj.Kind == ObjKind.Function && FirstStatement<FunctionStatementBody>(ParseDef(obj.Definition)) is { ReturnType: ScalarFunctionReturnType srt } f
+                && f.StatementList?.Statements.Count == 1 && (f.StatementList.Statements[0] as ReturnStatement ?? (f.StatementList.Statements[0] as BeginEndBlockStatement)?.StatementList.Statements.OfType<ReturnStatement>().SingleOrDefault()) is { Expression: not null } ret)
+            {
+                var map = new Dictionary<string, (string, SqlType)>(StringComparer.OrdinalIgnoreCase);
+                for (int i = 0; i < f.Parameters.Count; i++)
+                {
+                    var pt = TypeOf(f.Parameters[i].DataType);
+                    var sql = i < fc.Parameters.Count ? CoerceTo(fc.Parameters[i], TExpr(fc.Parameters[i], s, out var at), at, pt) : "NULL";
+                    map[f.Parameters[i].VariableName.Value] = (sql, pt);
+                }
+                subst.Push(map); var savedCtx = ctxDb; ctxDb = obj.Db;
+                try { var body = TExpr(ret.Expression, new Scope(), out _); t = TypeOf(srt.DataType); return "(" + body + ")"; }
+                finally { subst.Pop(); ctxDb = savedCtx; }
+            }
+        }
         if (fc.CallTarget != null && name is not ("object_id"))
         {
             // user scalar function dbo.f(...)

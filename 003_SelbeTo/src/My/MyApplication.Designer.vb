@@ -1,10 +1,7 @@
 Namespace My
 
-    ''' <summary>
-    ''' SelbeTo started on its own: the sign-in form (with the licence check) is the startup form;
-    ''' the program ends when it closes. An error that escapes the start (as the licence check's
-    ''' volume-serial call where kernel32 is missing, under Mono) ends the program there.
-    ''' </summary>
+    ' The program starts on its sign-in window; signing in hides it and opens the main window,
+    ' which ends the program when it closes.
     Partial Friend Class MyApplication
 
         Public Sub New()
