@@ -33,7 +33,7 @@ Public Class Frm_EntakhabGozareshDehyari1
 
 
         Dim str As String = ""
-        str = " where code_dy not in(select code_dy from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da   and a.code_dy=code_dy and Id='" & QuoteSql(Fensaro.modPublic.IdDeh) & "'  and Sath='5'  ) and code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da   and Id='" & QuoteSql(Fensaro.modPublic.IdDeh) & "'  and Sath='4'  )   "
+        str = " where code_dy not in(select code_dy from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da   and a.code_dy=code_dy and Id='" & QuoteSql(IdDeh) & "'  and Sath='5'  ) and code_a  in(select code_a from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da   and Id='" & QuoteSql(IdDeh) & "'  and Sath='4'  )   "
         If Not IdO = "" Then
             str += "and code_a='" & QuoteSql(IdO) & "' "
         End If
@@ -91,7 +91,7 @@ Public Class Frm_EntakhabGozareshDehyari1
         Dim str As String = ""
 
 
-        str = " where code_dy  in(select code_dy from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da   and a.code_dy=code_dy and Id='" & QuoteSql(Fensaro.modPublic.IdDeh) & "'  and Sath='5'  )   "
+        str = " where code_dy  in(select code_dy from dehyarientekab where a.code_a=code_a   and a.code_sh=code_sh and a.code_b=code_b  and a.code_da=code_da   and a.code_dy=code_dy and Id='" & QuoteSql(IdDeh) & "'  and Sath='5'  )   "
 
         dt = (objDbfunctions.FunQry_Sys("select * from dehyarishow as a " & str & " order by code_a,code_sh,code_b,code_da ", ClsFunction.DataType.DataTable))
         GridEX2.DataSource = dt

@@ -17,8 +17,8 @@ Public Module set_data
     Public con_Sys As New SqlConnection
     ''' <summary>The fiscal year (sal_mali.code) the reports read; 1 until one is chosen.</summary>
     Public id_salmali As String = "1"
-    ''' <summary>Today in the Shamsi calendar, "yyyy/mm/dd".</summary>
-    Public date_roze As String = MiladiToShamsi.tabdil(Today.Year, Today.Month, Today.Day)
+    ''' <summary>Today in the Shamsi calendar, "yyyy/mm/dd" (Fensaro's, taken at Frm_main load).</summary>
+    Public date_roze As String = ""
     ''' <summary>The Fensaro user whose scope rows (UserD.Id) limit the reports.</summary>
     Public user_Id As String = ""
     Public user_pas As String = ""
