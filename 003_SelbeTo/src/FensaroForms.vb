@@ -1,47 +1,47 @@
 ''' <summary>
-''' The forms SelbeTo opens that Fensaro (001) holds: the activation form of the licence check,
-''' About, users, restore and the password change. SelbeTo opens them as default instances, as it
-''' does its own forms: one form at a time, made anew once closed and disposed.
+''' The main program's windows these reports open (about, users, password change, restore,
+''' licence), each kept as one instance the way the program's own windows are: a disposed window
+''' is made again on next use.
 ''' </summary>
 Public Module FensaroForms
-    Private test_karbar As Global.Fensaro.Frm_test_karbar
-    Private darbare As Global.Fensaro.Frm_darbare
-    Private k_user As Global.Fensaro.Frm_K_User
-    Private restore As Global.Fensaro.Frm_Restore
-    Private takheir As Global.Fensaro.Frm_takheir_ramze_karbar
+    Private mDarbare As Fensaro.Frm_darbare
+    Private mKUser As Fensaro.Frm_K_User
+    Private mRamz As Fensaro.Frm_takheir_ramze_karbar
+    Private mRestore As Fensaro.Frm_Restore
+    Private mTest As Fensaro.Frm_test_karbar
 
-    Private Function Instance(Of T As {Form, New})(ByRef f As T) As T
-        If f Is Nothing OrElse f.IsDisposed Then f = New T
-        Return f
-    End Function
-
-    Public ReadOnly Property Frm_test_karbar As Global.Fensaro.Frm_test_karbar
+    Public ReadOnly Property Frm_darbare() As Fensaro.Frm_darbare
         Get
-            Return Instance(test_karbar)
+            If mDarbare Is Nothing OrElse mDarbare.IsDisposed Then mDarbare = New Fensaro.Frm_darbare
+            Return mDarbare
         End Get
     End Property
 
-    Public ReadOnly Property Frm_darbare As Global.Fensaro.Frm_darbare
+    Public ReadOnly Property Frm_K_User() As Fensaro.Frm_K_User
         Get
-            Return Instance(darbare)
+            If mKUser Is Nothing OrElse mKUser.IsDisposed Then mKUser = New Fensaro.Frm_K_User
+            Return mKUser
         End Get
     End Property
 
-    Public ReadOnly Property Frm_K_User As Global.Fensaro.Frm_K_User
+    Public ReadOnly Property Frm_takheir_ramze_karbar() As Fensaro.Frm_takheir_ramze_karbar
         Get
-            Return Instance(k_user)
+            If mRamz Is Nothing OrElse mRamz.IsDisposed Then mRamz = New Fensaro.Frm_takheir_ramze_karbar
+            Return mRamz
         End Get
     End Property
 
-    Public ReadOnly Property Frm_Restore As Global.Fensaro.Frm_Restore
+    Public ReadOnly Property Frm_Restore() As Fensaro.Frm_Restore
         Get
-            Return Instance(restore)
+            If mRestore Is Nothing OrElse mRestore.IsDisposed Then mRestore = New Fensaro.Frm_Restore
+            Return mRestore
         End Get
     End Property
 
-    Public ReadOnly Property Frm_takheir_ramze_karbar As Global.Fensaro.Frm_takheir_ramze_karbar
+    Public ReadOnly Property Frm_test_karbar() As Fensaro.Frm_test_karbar
         Get
-            Return Instance(takheir)
+            If mTest Is Nothing OrElse mTest.IsDisposed Then mTest = New Fensaro.Frm_test_karbar
+            Return mTest
         End Get
     End Property
 End Module

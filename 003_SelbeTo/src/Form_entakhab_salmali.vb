@@ -1,38 +1,47 @@
-Imports System.Data.SqlClient
-
-''' <summary>Chooses the fiscal year the reports read (set_data.id_salmali) from sal_mali.</summary>
+''' <summary>
+''' Chooses the fiscal year the reports cover (set_data.id_salmali, a sal_mali code), as the main
+''' window's status bar shows it; double click or Enter takes the year.
+''' </summary>
 Public Class Form_entakhab_salmali
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ComboBox1 As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend WithEvents ButtonX1 As New Button With {.Dock = DockStyle.Bottom, .Text = "تایید"}
+    Friend WithEvents DataGridView1 As New DataGridView
 
     Public Sub New()
         Text = "انتخاب سال مالی"
         RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterParent
-        Size = New Size(300, 120)
+        StartPosition = FormStartPosition.CenterScreen
         KeyPreview = True
-        Controls.Add(ComboBox1)
-        Controls.Add(ButtonX1)
-        AcceptButton = ButtonX1
+        ClientSize = New Size(360, 300)
+        DataGridView1.Dock = DockStyle.Fill
+        DataGridView1.ReadOnly = True
+        DataGridView1.AllowUserToAddRows = False
+        DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        DataGridView1.MultiSelect = False
+        DataGridView1.RowHeadersVisible = False
+        Controls.Add(DataGridView1)
     End Sub
 
-    Private Sub Form_entakhab_salmali_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        Dim dt As DataTable = objDbfunctions.FunQry("select distinct code from sal_mali order by code", ClsFunction.DataType.DataTable)
-        ComboBox1.Items.Clear()
-        For Each r As DataRow In dt.Rows
-            ComboBox1.Items.Add(Trim(r(0).ToString))
-        Next
-        ComboBox1.SelectedItem = Trim(set_data.id_salmali & "")
+    Private Sub Form_entakhab_salmali_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        DataGridView1.DataSource = objDbfunctions.FunQry(" select distinct code as [کد], shoro as [شروع], payan as [پایان] from sal_mali order by code ", ClsFunction.DataType.DataTable)
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX1.Click
-        If ComboBox1.SelectedItem IsNot Nothing Then set_data.id_salmali = ComboBox1.SelectedItem.ToString
+    Private Sub Pick()
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        set_data.id_salmali = DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim
+        Frm_main.ToolStripStatusLabel19.Text = "سال مالی :" & set_data.id_salmali
         Close()
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        Pick()
     End Sub
 
     Private Sub Form_entakhab_salmali_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Close()
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            Pick()
+        End If
     End Sub
 End Class

@@ -1,22 +1,30 @@
 ''' <summary>
-''' The list of uploads: which councils sent their accounts to the consolidated data (Ersal), with
-''' the council's name and the date and year of each upload.
+''' The list of uploads ("لیست ارسال ها"): which villages of the chosen scope (IdDeh) have sent
+''' their accounts to the central database (Ersal), for which year and when, the latest first.
 ''' </summary>
 Public Class Frm_EntakhabGozareshErsali
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents DataGridView1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
+    Friend WithEvents DataGridView1 As New DataGridView
 
     Public Sub New()
         Text = "لیست ارسال ها"
         RightToLeft = RightToLeft.Yes
-        Size = New Size(800, 500)
+        StartPosition = FormStartPosition.CenterScreen
         KeyPreview = True
+        ClientSize = New Size(640, 420)
+        DataGridView1.Dock = DockStyle.Fill
+        DataGridView1.ReadOnly = True
+        DataGridView1.AllowUserToAddRows = False
+        DataGridView1.RowHeadersVisible = False
+        DataGridView1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         Controls.Add(DataGridView1)
     End Sub
 
-    Private Sub Frm_EntakhabGozareshErsali_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        DataGridView1.DataSource = objDbfunctions.FunQry("select e.code_dy, d.name_dy, e.DateErsal, e.SalErsal from Ersal as e left join CalriRoRADSys.dbo.dehyari as d on d.code_dy = e.code_dy order by e.DateErsal desc", ClsFunction.DataType.DataTable)
+    Private Sub Frm_EntakhabGozareshErsali_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Dim scope As String = ""
+        If IdDeh <> "0" Then scope = " where code_dy in (select code_dy from dehyariShow where Id='" & Replace(IdDeh, "'", "''") & "') "
+        DataGridView1.DataSource = objDbfunctions.FunQry(" select code_a as [استان], code_sh as [شهرستان], code_b as [بخش], code_da as [دهستان], code_dy as [دهیاری], SalErsal as [سال], DateErsal as [تاریخ ارسال] from Ersal " & scope & " order by DateErsal desc ", ClsFunction.DataType.DataTable)
     End Sub
 
     Private Sub Frm_EntakhabGozareshErsali_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

@@ -1,108 +1,109 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' The province level of the reporting scope (Sath 1), as the county picker is for Sath 2: the
-''' left grid lists the provinces not yet chosen for the session IdDeh, the right one those chosen;
-''' a choice is a dehyarientekab row (Id, code_a, four "0" codes, SabtOs, level "1").
+''' Picks the provinces a consolidated report covers (level Sath '1' of the scope IdDeh in
+''' dehyarientekab), as Frm_EntakhabGozareshSharstan picks the counties under them: the left
+''' list holds the provinces not yet chosen (only the user's own when UserD gives the user any at
+''' this level), the right list the chosen ones. Noe names the level the callers ask for.
 ''' </summary>
 Public Class Frm_EntakhabGozareshOstan
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>The level the caller opens the picker for ("Ostan").</summary>
-    Public Noe As String = ""
-    Friend WithEvents OfficeFormAdorner1 As New Janus.Windows.Ribbon.OfficeFormAdorner
-    Friend WithEvents GridEX1 As New Janus.Windows.GridEX.GridEX
-    Friend WithEvents GridEX2 As New Janus.Windows.GridEX.GridEX
-    Friend WithEvents ButtonX2 As New Button With {.Text = "<<"}
-    Friend WithEvents ButtonX3 As New Button With {.Text = "<"}
-    Friend WithEvents ButtonX4 As New Button With {.Text = ">>"}
-    Friend WithEvents ButtonX5 As New Button With {.Text = ">"}
+    Public Noe As String = "Ostan"
+    Private components As System.ComponentModel.IContainer = New System.ComponentModel.Container
+    Friend OfficeFormAdorner1 As New Janus.Windows.Ribbon.OfficeFormAdorner(components)
+    Friend WithEvents DataGridView1 As New DataGridView
+    Friend WithEvents DataGridView2 As New DataGridView
+    Friend WithEvents ButtonAdd As New Button
+    Friend WithEvents ButtonAddAll As New Button
+    Friend WithEvents ButtonRemove As New Button
+    Friend WithEvents ButtonRemoveAll As New Button
 
     Public Sub New()
         OfficeFormAdorner1.Form = Me
         RightToLeft = RightToLeft.Yes
+        StartPosition = FormStartPosition.CenterScreen
         KeyPreview = True
-        Size = New Size(700, 500)
-        Dim t As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 3, .RowCount = 1}
-        t.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
-        t.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 60))
-        t.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 50))
-        Dim b As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown}
-        b.Controls.AddRange(New Control() {ButtonX5, ButtonX4, ButtonX3, ButtonX2})
-        GridEX1.Dock = DockStyle.Fill
-        GridEX2.Dock = DockStyle.Fill
-        t.Controls.Add(GridEX1, 0, 0)
-        t.Controls.Add(b, 1, 0)
-        t.Controls.Add(GridEX2, 2, 0)
-        Controls.Add(t)
+        ClientSize = New Size(620, 400)
+        For Each g As DataGridView In New DataGridView() {DataGridView1, DataGridView2}
+            g.ReadOnly = True
+            g.AllowUserToAddRows = False
+            g.AllowUserToDeleteRows = False
+            g.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            g.MultiSelect = False
+            g.RowHeadersVisible = False
+            g.Size = New Size(260, 380)
+            g.Top = 10
+        Next
+        DataGridView1.Left = 350
+        DataGridView2.Left = 10
+        Dim y As Integer = 120
+        For Each b In New Object()() {New Object() {ButtonAdd, "<"}, New Object() {ButtonAddAll, "<<"}, New Object() {ButtonRemove, ">"}, New Object() {ButtonRemoveAll, ">>"}}
+            Dim btn As Button = CType(b(0), Button)
+            btn.Text = CStr(b(1))
+            btn.SetBounds(285, y, 50, 28)
+            y += 36
+        Next
+        Controls.AddRange(New Control() {DataGridView1, DataGridView2, ButtonAdd, ButtonAddAll, ButtonRemove, ButtonRemoveAll})
     End Sub
 
-    Private Function Provinces(ByVal chosen As Boolean) As DataTable
-        Dim dt As New DataTable
-        Using cmd As New SqlCommand("select code_a, name_a from Ostan as a where " & If(chosen, "", "not ") & _
-                "exists (select * from dehyarientekab where code_a = a.code_a and Id = @Id and Sath = '1') order by code_a", set_data.con_Sys)
-            cmd.Parameters.AddWithValue("@Id", IdDeh)
-            Using da As New SqlDataAdapter(cmd)
-                da.Fill(dt)
-            End Using
-        End Using
-        Return dt
+    Private Shared Function SqlQuote(ByVal value As String) As String
+        Return Replace(value, "'", "''")
     End Function
 
     Private Sub DbShow()
-        GridEX1.DataSource = Provinces(False)
-        GridEX2.DataSource = Provinces(True)
+        Dim chosen As String = "select code_a from dehyarientekab where Id='" & SqlQuote(IdDeh) & "' and Sath='1'"
+        Dim mine As String = " and (code_a in (select code_a from UserD where Id='" & SqlQuote(set_data.user_Id) & "' and Sath=1) or not exists (select code_a from UserD where Id='" & SqlQuote(set_data.user_Id) & "' and Sath=1))"
+        DataGridView1.DataSource = objDbfunctions.FunQry_Sys("select code_a, name_a from Ostan where code_a not in (" & chosen & ")" & mine & " order by code_a", ClsFunction.DataType.DataTable)
+        DataGridView2.DataSource = objDbfunctions.FunQry_Sys("select code_a, name_a from Ostan where code_a in (" & chosen & ") order by code_a", ClsFunction.DataType.DataTable)
     End Sub
 
-    Private Sub Choose(ByVal codes As IEnumerable(Of String))
+    ''' <summary>Writes the chosen provinces at level 1, in dtIdDeh's column order.</summary>
+    Private Sub Choose(ByVal rows As IEnumerable(Of DataGridViewRow))
         dtIdDeh.Rows.Clear()
-        For Each c As String In codes
-            dtIdDeh.Rows.Add(IdDeh, c, "0", "0", "0", "0", True, False, False, False, False, "1")
+        For Each r As DataGridViewRow In rows
+            dtIdDeh.Rows.Add(IdDeh, r.Cells(0).Value.ToString.Trim, "0", "0", "0", "0", True, False, False, False, False, "1")
         Next
+        If dtIdDeh.Rows.Count = 0 Then Exit Sub
         Using bulkCopy As New SqlBulkCopy(set_data.con_Sys)
             bulkCopy.DestinationTableName = "dbo.dehyarientekab"
-            bulkCopy.WriteToServer(dtIdDeh)
-        End Using
-        DbShow()
-    End Sub
-
-    Private Sub Remove(ByVal code_a As String)
-        Using cmd As New SqlCommand("delete from dehyarientekab where Id = @Id" & If(code_a Is Nothing, "", " and code_a = @code_a"), set_data.con_Sys)
-            cmd.Parameters.AddWithValue("@Id", IdDeh)
-            If code_a IsNot Nothing Then cmd.Parameters.AddWithValue("@code_a", code_a)
-            cmd.ExecuteNonQuery()
+            Try
+                bulkCopy.WriteToServer(dtIdDeh)
+            Catch ex As Exception
+            End Try
         End Using
         DbShow()
     End Sub
 
     Private Sub Frm_EntakhabGozareshOstan_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        ' A new scope session takes the next free Id, as F1settings does.
-        If IdDeh = "0" Then
-            IdDeh = (Val(objDbfunctions.FunQry_Sys("select max(Id) from dehyarientekab", ClsFunction.DataType.DataTable).Rows(0)(0).ToString) + 1).ToString
-        End If
         DbShow()
     End Sub
 
-    Private Sub ButtonX5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX5.Click
-        If GridEX1.CurrentRow Is Nothing Then Exit Sub
-        Choose({GridEX1.CurrentRow.Cells("code_a").Value.ToString.Trim})
+    Private Sub ButtonAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonAdd.Click
+        If DataGridView1.CurrentRow Is Nothing Then
+            Pmsgbox.ShowMessage(1, "ردیف مورد نظر انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Choose(New DataGridViewRow() {DataGridView1.CurrentRow})
     End Sub
 
-    Private Sub ButtonX4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX4.Click
-        Dim codes As New List(Of String)
-        For i As Integer = 0 To GridEX1.RowCount - 1
-            codes.Add(GridEX1.GetRow(i).Cells("code_a").Value.ToString.Trim)
-        Next
-        If codes.Count > 0 Then Choose(codes)
+    Private Sub ButtonAddAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonAddAll.Click
+        Choose(DataGridView1.Rows.Cast(Of DataGridViewRow).ToList)
     End Sub
 
-    Private Sub ButtonX3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX3.Click
-        If GridEX2.CurrentRow Is Nothing Then Exit Sub
-        Remove(GridEX2.CurrentRow.Cells("code_a").Value.ToString.Trim)
+    ''' <summary>Drops a chosen province with everything chosen under it.</summary>
+    Private Sub ButtonRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonRemove.Click
+        If DataGridView2.CurrentRow Is Nothing Then
+            Pmsgbox.ShowMessage(1, "ردیف مورد نظر انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        objDbfunctions.FunQry_Sys(" delete from dehyarientekab where code_a='" & SqlQuote(DataGridView2.CurrentRow.Cells(0).Value.ToString.Trim) & "' and Id='" & SqlQuote(IdDeh) & "'", ClsFunction.DataType.DataTable)
+        DbShow()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX2.Click
-        Remove(Nothing)
+    Private Sub ButtonRemoveAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonRemoveAll.Click
+        objDbfunctions.FunQry_Sys(" delete from dehyarientekab where Id='" & SqlQuote(IdDeh) & "'", ClsFunction.DataType.DataTable)
+        DbShow()
     End Sub
 
     Private Sub Frm_EntakhabGozareshOstan_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

@@ -1,23 +1,30 @@
 ''' <summary>
-''' "Please wait" while a long fill runs: noe picks the job (4 all accounts chosen, 5 the trial
-''' balance tables, 11/13/12 the monthly performance tables); the form closes when it is done.
+''' The "please wait" window that fills report data while it shows, then closes: noe 4 picks every
+''' account (Frm_EntakhabHesab.EntakhabHameHesab), 5 rebuilds the budget tables
+''' (Frm_GozareshTajmi.reset_table), 11, 12 and 13 fill the monthly performance reports
+''' (PrintAmalgarMahaneShow, PrintAmalgarMahane3Show, PrintAmalgarMahaneShow2).
 ''' </summary>
 Public Class SplashScreen
     Inherits System.Windows.Forms.Form
 
     Public noe As Integer
+    Friend WithEvents Label1 As New Label
 
     Public Sub New()
-        Dim l As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Text = "لطفا منتظر بمانید ..."}
-        Controls.Add(l)
         FormBorderStyle = FormBorderStyle.None
         StartPosition = FormStartPosition.CenterScreen
-        Size = New Size(300, 80)
+        ShowInTaskbar = False
         RightToLeft = RightToLeft.Yes
+        ClientSize = New Size(320, 80)
+        Label1.Dock = DockStyle.Fill
+        Label1.TextAlign = ContentAlignment.MiddleCenter
+        Label1.Text = "لطفا صبر کنید ..."
+        Controls.Add(Label1)
     End Sub
 
     Private Sub SplashScreen_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Application.DoEvents()
+        Cursor = Cursors.WaitCursor
         Try
             Select Case noe
                 Case 4 : Frm_EntakhabHesab.EntakhabHameHesab()
@@ -26,8 +33,11 @@ Public Class SplashScreen
                 Case 12 : Frm_GozareshTajmi.PrintAmalgarMahane3Show()
                 Case 13 : Frm_GozareshTajmi.PrintAmalgarMahaneShow2()
             End Select
-        Finally
-            Close()
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        Cursor = Cursors.Default
+        noe = 0
+        Close()
     End Sub
 End Class

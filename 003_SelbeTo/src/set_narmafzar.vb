@@ -1,13 +1,22 @@
 ''' <summary>
-''' What this run of SelbeTo is: GogareshJameMostagel is set by Fensaro when it opens the reports of
-''' the separate (internet) data; the kind of accounting is Fensaro's (Fensaro.set_narmafzar.NoeMali).
+''' What the installation holds, as the reports ask it: the kind of accounting (NoeMali 3 village,
+''' 4 general, ...) and whether the main program opened the reports for an independent
+''' consolidation (the same flag as modPublic.GogareshJameMostagel).
 ''' </summary>
-Public Module set_narmafzar
-    Public GogareshJameMostagel As Boolean
-
-    Public ReadOnly Property NoeMali As Integer
+Public Class set_narmafzar
+    ''' <summary>Fensaro's: the reports follow the accounting of the program that opened them.</summary>
+    Public Shared ReadOnly Property NoeMali() As Integer
         Get
             Return Fensaro.set_narmafzar.NoeMali
         End Get
     End Property
-End Module
+
+    Public Shared Property GogareshJameMostagel() As Boolean
+        Get
+            Return modPublic.GogareshJameMostagel
+        End Get
+        Set(ByVal value As Boolean)
+            modPublic.GogareshJameMostagel = value
+        End Set
+    End Property
+End Class

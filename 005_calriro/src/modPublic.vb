@@ -62,4 +62,19 @@ Public Module modPublic
     Public DastrasiKarbaranJadid As Boolean = False
     Public sal99 As Boolean = False
     Public FrmFont As String = "Tahoma"
+    ''' <summary>The program folder (set_data.buffer), for the forms that name it alone.</summary>
+    Public ReadOnly Property buffer As String
+        Get
+            Return set_data.buffer
+        End Get
+    End Property
+    ''' <summary>The chosen fiscal year (set_data.salmali), for the forms that name it alone.</summary>
+    Public Property salmali As Integer
+        Get
+            Return set_data.salmali
+        End Get
+        Set(ByVal value As Integer)
+            set_data.salmali = value
+        End Set
+    End Property
 End Module
