@@ -76,6 +76,10 @@ Public Class Frm_EntakhabGozareshOstan
     End Sub
 
     Private Sub Frm_EntakhabGozareshOstan_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        ' A new scope session takes the next free Id, as F1settings does.
+        If IdDeh = "0" Then
+            IdDeh = (Val(objDbfunctions.FunQry_Sys("select max(Id) from dehyarientekab", ClsFunction.DataType.DataTable).Rows(0)(0).ToString) + 1).ToString
+        End If
         DbShow()
     End Sub
 
