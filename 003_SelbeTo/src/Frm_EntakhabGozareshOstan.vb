@@ -78,7 +78,8 @@ Public Class Frm_EntakhabGozareshOstan
     Private Sub Frm_EntakhabGozareshOstan_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         ' A new scope session takes the next free Id, as F1settings does.
         If IdDeh = "0" Then
-            IdDeh = (Val(objDbfunctions.FunQry_Sys("select max(Id) from dehyarientekab", ClsFunction.DataType.DataTable).Rows(0)(0).ToString) + 1).ToString
+            Dim rID As DataTable = objDbfunctions.FunQry_Sys("select max(Id) from dehyarientekab", ClsFunction.DataType.DataTable)
+            IdDeh = If(rID.Rows.Count > 0, (Val(rID.Rows(0)(0).ToString) + 1).ToString, "1")
         End If
         DbShow()
     End Sub
