@@ -4,7 +4,12 @@
 ''' consolidation (the same flag as modPublic.GogareshJameMostagel).
 ''' </summary>
 Public Class set_narmafzar
-    Public Shared NoeMali As Integer
+    ''' <summary>Fensaro's: the reports follow the accounting of the program that opened them.</summary>
+    Public Shared ReadOnly Property NoeMali() As Integer
+        Get
+            Return Fensaro.set_narmafzar.NoeMali
+        End Get
+    End Property
 
     Public Shared Property GogareshJameMostagel() As Boolean
         Get
