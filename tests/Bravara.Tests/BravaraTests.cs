@@ -10,7 +10,18 @@ using Xunit;
 
 // Bravara's jobs through its own code, against the SQL Server stand-in that the test run starts
 // (build.sh) and the SMS stand-in the SMS test starts.
-public class BravaraTests
+// The start-up upgrade (Frm_main1's Load runs it) once, for a village of province "04", before the tests.
+public class StartedInProvince04
+{
+    public StartedInProvince04()
+    {
+        ClsFunction.con = new SqlConnection("server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= ");
+        ClsFunction.code_dy = "04/01/01/01/01";
+        ClassCreatData.CreatData();
+    }
+}
+
+public class BravaraTests : IClassFixture<StartedInProvince04>
 {
     const string Company = "server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= ";
 
@@ -92,13 +103,13 @@ public class BravaraTests
     // --- jobs against the database ---
 
     [Fact]
-    public void StartUpgradeCreatesTheLevyTablesAndSeedsTheProvinceLevies()
+    public void StartUpgradeCreatesTheLevyTablesAndSeedsTheLevyKindsOnce()
     {
         SignIn("04/01/01/01/01");
-        ClassCreatData.CreatData();
 
         DataTable kinds = ClsFunction.FunQry(false, "select Id from Table_ER_ZarayebList order by cast(Id as int)");
-        Assert.Contains("18", kinds.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim()));
+        // The levy kinds every village has (the province's own, 15 to 18, only where the first start was in "04").
+        Assert.Equal(Enumerable.Range(1, 14).Select(i => i.ToString()), kinds.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim()).Take(14));
         Assert.Equal(1, ClsFunction.FunQry(false, "select column_name from INFORMATION_SCHEMA.COLUMNS where column_name='Ebtal' and table_name='H_Table_Parvane'").Rows.Count);
         Assert.Equal(0, ClsFunction.FunQry(false, "select * from H_Table_Jalase").Rows.Count);
         // A second start finds the marker and adds nothing.
@@ -123,7 +134,6 @@ public class BravaraTests
     public void PersonBalanceSumsLeviesLessDiscountAndReceipts()
     {
         SignIn("01/02/03/04/07");
-        ClassCreatData.CreatData();
         string dy = "'01/02/03/04/07'";
         foreach (string table in new[] { "Table_ER_Khanevar_Afrad", "Table_AR_Avaledore", "Table_AR_MohasebeFardi", "Table_Avarez_Daryaft" })
             ClsFunction.FunQry(false, "delete from " + table + " where code_dy=" + dy);
