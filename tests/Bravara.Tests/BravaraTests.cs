@@ -152,6 +152,28 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
         Assert.Equal(150m, Convert.ToDecimal(dt.Rows[0]["Bedehi"]));   // receipt
     }
 
+    // The handler names Classfrm, whose fields are calriro's and Miritor's windows too.
+    [Fact(Skip = "needs calriro.exe and Miritor.exe fully built in bin/")]
+    public void StoredLevyRunIsLoadedWhenChosenAndOfferedForCalculation()
+    {
+        SignIn("01/02/03/04/08");
+        string dy = "'01/02/03/04/08'";
+        ClsFunction.FunQry(false, "delete from Table_AR_Mohasebe where code_dy=" + dy);
+        ClsFunction.FunQry(false, "delete from Table_AR_M_Avarez where code_dy=" + dy);
+        ClsFunction.FunQry(false, "insert into Table_AR_M_Avarez (Id, Name, code_dy) values (3, N'عوارض زباله', " + dy + ")");
+        ClsFunction.FunQry(false, "insert into Table_AR_Mohasebe (id, IdAvarez, code_dy, DateMohasebe, AzDate, TaDate, Mohlat, Message) values (5, 3, " + dy + ", '1403/02/01', '1403/01/01', '1403/12/29', '30', N'پرداخت')");
+        var run = new Frm_AR_Mohasebea();
+        T Field<T>(string name) => (T)typeof(Frm_AR_Mohasebea).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(run);
+
+        Field<Control>("TId").Text = "5";
+
+        Assert.Equal("عوارض زباله", Field<Control>("TName").Text);
+        Assert.Equal("1403/12/29", Field<Control>("TTaDate").Text);
+        Assert.Equal("30", Field<Control>("TMohlat").Text);
+        Assert.True(Field<ToolStripButton>("MohasebeButton").Enabled);
+        Assert.False(Field<ToolStripButton>("SaveButton").Enabled);
+    }
+
     // --- the rules the jobs rest on ---
 
     [Fact]
