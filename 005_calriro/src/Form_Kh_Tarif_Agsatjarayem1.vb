@@ -6,7 +6,7 @@ Public Class Form_Kh_Tarif_Agsatjarayem1
 
     Friend WithEvents t2 As TextBox
     Friend WithEvents t1 As TextBox
-    Friend WithEvents dta As DataGridView
+    Public dta As New DataTable
     Friend WithEvents t9 As TextBox
     Friend WithEvents t10 As TextBox
     Friend WithEvents GridEX1 As Janus.Windows.GridEX.GridEX
@@ -28,10 +28,6 @@ Public Class Form_Kh_Tarif_Agsatjarayem1
         t1 = New TextBox
         t1.Name = "t1"
         flow.Controls.Add(t1)
-        dta = New DataGridView
-        dta.Name = "dta"
-        dta.Size = New Size(760, 300)
-        flow.Controls.Add(dta)
         t9 = New TextBox
         t9.Name = "t9"
         flow.Controls.Add(t9)

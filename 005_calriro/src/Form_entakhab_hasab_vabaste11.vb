@@ -4,7 +4,7 @@
 Public Class Form_entakhab_hasab_vabaste11
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents dtab As DataGridView
+    Public dtab As New DataTable
     Friend WithEvents DataGridView1 As Janus.Windows.GridEX.GridEX
     Public shart As String = ""
     Public noe As Integer
@@ -13,10 +13,6 @@ Public Class Form_entakhab_hasab_vabaste11
         Dim flow As New FlowLayoutPanel
         flow.Dock = DockStyle.Fill
         flow.AutoScroll = True
-        dtab = New DataGridView
-        dtab.Name = "dtab"
-        dtab.Size = New Size(760, 300)
-        flow.Controls.Add(dtab)
         DataGridView1 = New Janus.Windows.GridEX.GridEX
         DataGridView1.Name = "DataGridView1"
         DataGridView1.Size = New Size(760, 300)

@@ -8,7 +8,7 @@ Public Class Form_sanad_aftatahe_a
     Friend WithEvents TextBox1 As TextBox
     Friend WithEvents DataGridView1 As DataGridView
     Friend WithEvents TextBox10 As TextBox
-    Friend WithEvents dtab As DataGridView
+    Public dtab As New DataTable
     Friend WithEvents TextBox2 As TextBox
 
     Public Sub New()
@@ -28,10 +28,6 @@ Public Class Form_sanad_aftatahe_a
         TextBox10 = New TextBox
         TextBox10.Name = "TextBox10"
         flow.Controls.Add(TextBox10)
-        dtab = New DataGridView
-        dtab.Name = "dtab"
-        dtab.Size = New Size(760, 300)
-        flow.Controls.Add(dtab)
         TextBox2 = New TextBox
         TextBox2.Name = "TextBox2"
         flow.Controls.Add(TextBox2)
