@@ -4,7 +4,12 @@ Partial Public Class ClsFunction
 
     ''' <summary>True when the organisation's settings (samat.EmzaSanad) print signatures on vouchers.</summary>
     Function EmzaSanad() As Boolean
-        Dim cmd As New SqlCommand("select top 1 EmzaSanad from samat where code_a=@a and code_sh=@sh and code_b=@b and code_da=@da and code_dy=@dy", setcon())
+        Return SamatFlag("EmzaSanad")
+    End Function
+
+    ''' <summary>A yes/no column of the organisation's settings row (samat); False when unset.</summary>
+    Function SamatFlag(ByVal column As String) As Boolean
+        Dim cmd As New SqlCommand("select top 1 " & column & " from samat where code_a=@a and code_sh=@sh and code_b=@b and code_da=@da and code_dy=@dy", setcon())
         cmd.Parameters.AddWithValue("@a", set_data.code_a & "")
         cmd.Parameters.AddWithValue("@sh", set_data.code_sh & "")
         cmd.Parameters.AddWithValue("@b", set_data.code_b & "")

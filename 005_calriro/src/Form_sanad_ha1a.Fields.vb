@@ -4,5 +4,4 @@ Partial Class Form_sanad_ha1a
     Public con_Sys As String = ""
     Public rid As Integer
     Public rindex As Integer
-    Public TestControlDate As String = ""
 End Class
