@@ -1,16 +1,16 @@
 ''' <summary>
-''' Form_show: a form other forms open; it holds the controls and values they set and read.
+''' Opens accounting forms for the other modules: the voucher form showing voucher shomare_sanad
+''' (Form_sanad_ha1a reads it on load) and the cheque-book form.
 ''' </summary>
 Public Class Form_show
-    Inherits System.Windows.Forms.Form
+    ''' <summary>The voucher number the voucher form is to show; 0 for none.</summary>
+    Public Shared shomare_sanad As Integer
 
-    Public shomare_sanad As String = ""
+    Public Shared Sub form_sanad_show()
+        Form_sanad_ha1a.ShowDialog()
+    End Sub
 
-    Public Sub New()
-        Name = "Form_show"
-        Text = "Form_show"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
+    Public Shared Sub Form_Tarife_Daste_Chek_show()
+        Form_Tarife_Daste_Chek.ShowDialog()
     End Sub
 End Class
