@@ -10,10 +10,21 @@ ROOT=$(pwd)
 # declarations allow: repeated until every part is built or a round makes no progress.
 PASS1="004_fensaro/src/fensaro.vbproj
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
-009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj"
+009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
+001_Fensaro/src/Fensaro.vbproj
+003_SelbeTo/src/SelbeTo.vbproj
+005_calriro/src/calriro.vbproj
+006_mivirel/src/mivirel.vbproj
+007_Miritor/src/Miritor.vbproj
+002_Bravara/src/Bravara.csproj"
 # Pass 2: full builds, against the others' reference assemblies, into bin/; with the stand-ins.
 PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
-$PASS1"
+004_fensaro/src/fensaro.vbproj
+001_Fensaro/src/Fensaro.vbproj
+008_NomayeshRalrator/src/NomayeshRalrator.vbproj
+009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
+003_SelbeTo/src/SelbeTo.vbproj
+002_Bravara/src/Bravara.csproj"
 
 B="dotnet build -nologo -v:q -clp:ErrorsOnly -p:WarningLevel=0"
 fail=0
@@ -36,12 +47,27 @@ for p in $PASS2; do
   $B "$p" || fail=1
 done
 cp -f 001_Fensaro/src/setting.ini bin/
+# The SQL Server stand-in, and the database files the code copies and attaches, made from db/.
+dotnet build -c Release -nologo -v:q -clp:ErrorsOnly stubs/SqlServer/SqlServer.csproj || fail=1
+mkdir -p bin/data/DataEmpty
+for f in FensaroCompany:DataEmpty/FENSARO_Data Fensaro_Sys:Fensaro_Sys_Data mivirel:mivirel; do
+  out="bin/data/${f#*:}.mdf"; src="db/${f%%:*}.sql"
+  [ "$out" -nt "$src" ] && continue
+  # A batch that fails is reported in the log; the file is made all the same.
+  dotnet stubs/SqlServer/bin/Release/net10.0/SqlServerStandIn.dll --data obj/sqlmake \
+    --make-file "$src" "$out" > "obj/sqlmake-${f%%:*}.log" 2>&1
+  tail -1 "obj/sqlmake-${f%%:*}.log"
+  [ -f "$out" ] || fail=1
+done
+cp -f bin/data/DataEmpty/FENSARO_Data.mdf bin/data/FENSARO_Data.mdf
 [ $fail = 0 ] || { echo "BUILD FAILED"; exit 1; }
 [ "${1:-}" = build ] && exit 0
 
 # Tests: under Mono, with a virtual display for the forms; the SQL Server stand-in, where it is
 # built, serves the databases.
 export MONO_IOMAP=all
+export NTLM_USER_FILE="$ROOT/obj/sqldata/ntlm_user"
+bash stubs/SqlServer/start.sh || fail=1
 passed=0; failed=0
 for t in tests/*/*.??proj; do
   [ -e "$t" ] || continue
@@ -51,6 +77,7 @@ for t in tests/*/*.??proj; do
   failed=$((failed + $(echo "$line" | sed -E 's/.*Failed: +([0-9]+),.*/\1/')))
   passed=$((passed + $(echo "$line" | sed -E 's/.*Passed: +([0-9]+),.*/\1/')))
 done
+bash stubs/SqlServer/stop.sh
 echo "$passed passed, $failed failed"
 [ $failed = 0 ] || fail=1
 exit $fail

@@ -1,12 +1,12 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
-using FensaroTextbox;
+using fensaro;
 using DevComponents.DotNetBar.Controls;
 using FarsiMessageBox;
 using Fensaro;
-using Calriro;
 using Miritor;
+using set_data = Fensaro.set_data;
 using Microsoft.VisualBasic.CompilerServices;
 namespace Bravara
 {

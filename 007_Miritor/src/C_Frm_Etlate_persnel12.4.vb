@@ -27,8 +27,8 @@ Partial Public Class C_Frm_Etlate_persnel12
             If dt.Rows(0).Item(0) = True Or dt.Rows(0).Item(1) = True Then
                 TextBox1.Enabled = True
                 TextBox2.Enabled = False
-                TextboxX_fensaroAll1.Enabled = False
-                TextboxX_fensaroAll2.Enabled = False
+                TextboxX_chekadAll1.Enabled = False
+                TextboxX_chekadAll2.Enabled = False
                 TextBox3.Enabled = False
                 TextBox4.Enabled = False
                 TextBox5.Enabled = False
@@ -64,8 +64,8 @@ Partial Public Class C_Frm_Etlate_persnel12
             NewToolStripButton.Enabled = True
             TextBox1.Enabled = True
             TextBox2.Enabled = True
-            TextboxX_fensaroAll1.Enabled = True
-            TextboxX_fensaroAll2.Enabled = True
+            TextboxX_chekadAll1.Enabled = True
+            TextboxX_chekadAll2.Enabled = True
             TextBox3.Enabled = True
             TextBox4.Enabled = True
             TextBox5.Enabled = True
@@ -164,18 +164,18 @@ Partial Public Class C_Frm_Etlate_persnel12
             CheckBox8.Checked = False
             PictureBox1.Image = Nothing
             LabelX18.Visible = False
-            TextboxX_fensaroAll1.Visible = False
+            TextboxX_chekadAll1.Visible = False
             ' This disabling is temporary, because set_sabt_p at the end re-enables this box for
             ' an unknown code.
-            TextboxX_fensaroAll2.Enabled = False
+            TextboxX_chekadAll2.Enabled = False
         End If
         dt = objDbfunctions.FunQry("SELECT DateG_fal,UserName,Pas,monbaile from p_etlate_persnel where code_p=N'" & Replace(Trim(TextBox1.Text), "'", "''") & "'   and code_a='" & SqlLiteral(set_data.code_a) & "'  and code_sh='" & SqlLiteral(set_data.code_sh) & "' and code_b='" & SqlLiteral(set_data.code_b) & "' and code_da='" & SqlLiteral(set_data.code_da) & "' and code_dy='" & SqlLiteral(set_data.code_dy) & "'  ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
-            TextboxX_fensaroAll1.Text = Trim(dt.Rows(0)(0).ToString)
-            TextboxX_fensaroAll2.Text = Trim(dt.Rows(0)(3).ToString)
+            TextboxX_chekadAll1.Text = Trim(dt.Rows(0)(0).ToString)
+            TextboxX_chekadAll2.Text = Trim(dt.Rows(0)(3).ToString)
         Else
-            TextboxX_fensaroAll1.Clear()
-            TextboxX_fensaroAll2.Clear()
+            TextboxX_chekadAll1.Clear()
+            TextboxX_chekadAll2.Clear()
         End If
         ' Runs last so the enabled state matches the code just loaded and overrides any enabling
         ' or disabling done above.
@@ -204,10 +204,10 @@ Partial Public Class C_Frm_Etlate_persnel12
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         dg_select()
     End Sub
-    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         dg_select()
         If e.KeyCode = Keys.Right Then
             ComboBox3.Focus()
@@ -312,23 +312,23 @@ Partial Public Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Me.Close()
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         sabt_p()
     End Sub
 
-    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editToolStripButton.Click
         edit_p()
     End Sub
 
-    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteToolStripButton.Click
         delete_p()
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         TDeh.Clear()
         set_data.code_a = code_a
         set_data.code_sh = code_sh
@@ -339,7 +339,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         reset_p()
     End Sub
 
-    Private Sub ButtonX13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX13.Click
         ' The dialog opens only if sabte_farii leaves at least one row in dtab. Its first two
         ' columns are copied into the dialog.
         sabte_farii()
@@ -361,7 +361,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         End If
     End Sub
 
-    Private Sub ButtonX11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX11.Click
         ' Same flow as the bank account button, but it opens the address dialog.
         sabte_farii()
         If dtab.Rows.Count < 1 Then Exit Sub

@@ -22,6 +22,7 @@ namespace CrystalDecisions.Windows.Forms
             labels.Height = 120;
             labels.View = View.Details;
             labels.FullRowSelect = true;
+            labels.HeaderStyle = ColumnHeaderStyle.None;
             labels.RightToLeft = RightToLeft.Yes;
             labels.RightToLeftLayout = true;
             labels.Columns.Add("", 200);
@@ -72,6 +73,13 @@ namespace CrystalDecisions.Windows.Forms
         public void RefreshReport()
         {
             ShowReport(reportSource as ReportDocument);
+        }
+
+        /// <summary>Values set on the report after it was given are shown once the viewer appears.</summary>
+        protected override void OnVisibleChanged(EventArgs e)
+        {
+            base.OnVisibleChanged(e);
+            if (Visible) ShowReport(reportSource as ReportDocument);
         }
 
         private void ShowReport(ReportDocument doc)
