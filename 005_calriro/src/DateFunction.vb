@@ -4,7 +4,7 @@ Option Compare Text
 ''' Holds shared date, amount and leave helpers. Persian dates are handled as zero-padded yyyy/mm/dd
 ''' text throughout, with positions 1–4 read as the year and 6–7 as the month.
 ''' </summary>
-Public Class DateFunction
+Partial Public Class DateFunction
     ''' <summary>
     ''' Splits the amount into its last three digits and the rest. The rest is padded with "000" and
     ''' written by Adad, and the last three are written by Three and joined with " و ". Example:
