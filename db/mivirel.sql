@@ -683,7 +683,7 @@ CREATE TABLE [dbo].[g_anbar1] (
     [code_mf] int NULL,
     [sharh] nvarchar(500) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
-    [noe] smallint NULL DEFAULT ((0))
+    [noe] char(1) NULL
 )
 GO
 
@@ -695,7 +695,7 @@ CREATE TABLE [dbo].[g_anbar2] (
     [tadad] float NULL,
     [mab_v] float NULL,
     [sh_darkhast] numeric(6, 0) NULL DEFAULT ((0)),
-    [noe] smallint NULL DEFAULT ((0)),
+    [noe] char(1) NULL,
     [sh_amval] numeric(18, 0) NULL DEFAULT ((0)),
     [takhphiph] nvarchar(50) NULL,
     [code_k] int NULL DEFAULT ((0)),
@@ -830,7 +830,7 @@ CREATE TABLE [dbo].[havale_a1] (
     [sharh] nvarchar(500) NULL,
     [code_h_m] char(20) NULL,
     [falag1] nvarchar(50) NULL,
-    [noe] smallint NULL DEFAULT ((0)),
+    [noe] char(1) NULL,
     [sh_gabz] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0))
 )
@@ -846,7 +846,7 @@ CREATE TABLE [dbo].[havale_a2] (
     [code_h_k] nvarchar(50) NULL,
     [tadad] float NULL DEFAULT ((0)),
     [mab_v] float NULL DEFAULT ((0)),
-    [noe] smallint NULL DEFAULT ((0)),
+    [noe] char(1) NULL,
     [sh_gabz] int NULL DEFAULT ((0)),
     [sh_amval] numeric(18, 0) NULL DEFAULT ((0)),
     [code_k_m] int NULL DEFAULT ((0)),
@@ -1615,6 +1615,6 @@ GO
 
 -- The code ALTERs this view at start once it has added code_g_k, code_m_k, noe; until then
 -- those columns read NULL here.
-CREATE VIEW [dbo].[forosh_amval_show] AS SELECT        forosh_amval.date_f, forosh_amval.sh_amval, forosh_amval.mab, forosh_amval.sh_soratjalase, forosh_amval.sharh, g_anbar.code_k, NULL AS [code_g_k], NULL AS [code_m_k],      g_anbar.name2, forosh_amval.code_f, g_anbar.vahad, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.salmali, '0' AS code_k_m,'0' AS  code_m_m,'0' AS  code_k_t,'0' AS  code_m_t,NULL AS [noe]  FROM            forosh_amval INNER JOIN     g_anbar ON forosh_amval.sh_amval = g_anbar.sh_amval AND NULL = 'b' UNION SELECT        forosh_amval_1.date_f, forosh_amval_1.sh_amval, forosh_amval_1.mab, forosh_amval_1.sh_soratjalase, forosh_amval_1.sharh, mojode_aval_dore_amval.code_k,    mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, forosh_amval_1.code_f, mojode_aval_dore_amval.vahad,    mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.salmali, '0' AS code_k_m, '0' AS code_m_m, '0' AS code_k_t, '0' AS code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_1 INNER JOIN      mojode_aval_dore_amval ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval UNION SELECT        forosh_amval_2.date_f, forosh_amval_2.sh_amval, forosh_amval_2.mab, forosh_amval_2.sh_soratjalase, forosh_amval_2.sharh, mojode_aval_dore_amval_vahedha_show.code_k,   mojode_aval_dore_amval_vahedha_show.code_k_g, mojode_aval_dore_amval_vahedha_show.code_k_k, mojode_aval_dore_amval_vahedha_show.name_k, forosh_amval_2.code_f,     mojode_aval_dore_amval_vahedha_show.vahad, mojode_aval_dore_amval_vahedha_show.code_a, mojode_aval_dore_amval_vahedha_show.name_a,      mojode_aval_dore_amval_vahedha_show.salmali, mojode_aval_dore_amval_vahedha_show.code_k_m, mojode_aval_dore_amval_vahedha_show.code_m_m,   mojode_aval_dore_amval_vahedha_show.code_k_t, mojode_aval_dore_amval_vahedha_show.code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_2 INNER JOIN    mojode_aval_dore_amval_vahedha_show ON forosh_amval_2.sh_amval = mojode_aval_dore_amval_vahedha_show.sh_amval
+CREATE VIEW [dbo].[forosh_amval_show] AS SELECT        forosh_amval.date_f, forosh_amval.sh_amval, forosh_amval.mab, forosh_amval.sh_soratjalase, forosh_amval.sharh, g_anbar.code_k, NULL AS [code_g_k], NULL AS [code_m_k],      g_anbar.name2, forosh_amval.code_f, g_anbar.vahad, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.salmali, '0' AS code_k_m,'0' AS  code_m_m,'0' AS  code_k_t,'0' AS  code_m_t,NULL AS [noe]  FROM            forosh_amval INNER JOIN     g_anbar ON forosh_amval.sh_amval = g_anbar.sh_amval AND g_anbar.noe = 'b' UNION SELECT        forosh_amval_1.date_f, forosh_amval_1.sh_amval, forosh_amval_1.mab, forosh_amval_1.sh_soratjalase, forosh_amval_1.sharh, mojode_aval_dore_amval.code_k,    mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, forosh_amval_1.code_f, mojode_aval_dore_amval.vahad,    mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.salmali, '0' AS code_k_m, '0' AS code_m_m, '0' AS code_k_t, '0' AS code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_1 INNER JOIN      mojode_aval_dore_amval ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval UNION SELECT        forosh_amval_2.date_f, forosh_amval_2.sh_amval, forosh_amval_2.mab, forosh_amval_2.sh_soratjalase, forosh_amval_2.sharh, mojode_aval_dore_amval_vahedha_show.code_k,   mojode_aval_dore_amval_vahedha_show.code_k_g, mojode_aval_dore_amval_vahedha_show.code_k_k, mojode_aval_dore_amval_vahedha_show.name_k, forosh_amval_2.code_f,     mojode_aval_dore_amval_vahedha_show.vahad, mojode_aval_dore_amval_vahedha_show.code_a, mojode_aval_dore_amval_vahedha_show.name_a,      mojode_aval_dore_amval_vahedha_show.salmali, mojode_aval_dore_amval_vahedha_show.code_k_m, mojode_aval_dore_amval_vahedha_show.code_m_m,   mojode_aval_dore_amval_vahedha_show.code_k_t, mojode_aval_dore_amval_vahedha_show.code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_2 INNER JOIN    mojode_aval_dore_amval_vahedha_show ON forosh_amval_2.sh_amval = mojode_aval_dore_amval_vahedha_show.sh_amval
 GO
 
