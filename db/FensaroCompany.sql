@@ -5202,11 +5202,43 @@ CREATE TABLE [dbo].[d_kartable_namevarde] (
 )
 GO
 
-CREATE TABLE [dbo].[d_shakhs_daronsazmani_show] (
-    [name_k] nvarchar(100) NULL,
-    [onvan] nvarchar(50) NULL,
-    [code_sh] char(10) NULL
+-- The secretariat's people inside and outside the organisation (Fensaro's
+-- Frm_jadavele_paye_sazman: the columns its lists and saves name).
+CREATE TABLE [dbo].[d_shakhs_daronsazmani] (
+    [code_sh] char(10) NOT NULL,
+    [name] nvarchar(100) NULL,
+    [famili] nvarchar(100) NULL,
+    [email] nvarchar(100) NULL,
+    [tel] nvarchar(50) NULL,
+    [onvan] nvarchar(100) NULL,
+    [code_vahed] nvarchar(50) NULL,
+    [g_fal] bit NOT NULL DEFAULT ((0))
 )
+GO
+
+CREATE TABLE [dbo].[d_shakhs_boronsazmani] (
+    [code_sh] char(10) NOT NULL,
+    [noe] nvarchar(50) NULL,
+    [moasese] nvarchar(200) NULL,
+    [name] nvarchar(100) NULL,
+    [onvan] nvarchar(100) NULL,
+    [ertebat] nvarchar(100) NULL,
+    [groh] nvarchar(100) NULL,
+    [tel1] nvarchar(50) NULL,
+    [tel2] nvarchar(50) NULL,
+    [fax1] nvarchar(50) NULL,
+    [fax2] nvarchar(50) NULL,
+    [email] nvarchar(100) NULL,
+    [address] nvarchar(500) NULL,
+    [g_fal] bit NOT NULL DEFAULT ((0))
+)
+GO
+
+-- The people inside the organisation with their full name (the letter views' name_k) and post.
+CREATE VIEW [dbo].[d_shakhs_daronsazmani_show] AS
+SELECT code_sh, name, famili, LTRIM(RTRIM(ISNULL(name, N'') + N' ' + ISNULL(famili, N''))) AS name_k,
+       onvan, code_vahed, email, tel, g_fal
+FROM dbo.d_shakhs_daronsazmani
 GO
 
 CREATE TABLE [dbo].[d_shakhse_daron_boron_sazmani] (

@@ -94,7 +94,11 @@ CREATE TABLE [dbo].[shercat] (
     [SystemPay] varbinary(max) NULL,
     [SystemGT] varbinary(max) NULL,
     [CountK] varbinary(max) NULL,
-    [systemkh] nvarchar(50) NULL
+    [systemkh] nvarchar(50) NULL,
+    [TDP] varbinary(max) NULL,
+    [TDG] varbinary(max) NULL,
+    [NameFont] nvarchar(100) NULL,
+    [SizeFont] int NULL
 )
 GO
 
@@ -139,7 +143,8 @@ GO
 -- Hand-written part of Fensaro_Sys.
 
 -- calriro's rights per user (Form_Main_mali_a1.13.vb and Fensaro's Frm_tarif_karbar_mali read
--- columns 3 to 44 by position as booleans; column 1 is the name, column 2 the password).
+-- columns 3 to 44 by position as booleans; column 1 is the name, column 2 the password; the flags
+-- after a42 they read by name).
 CREATE TABLE [dbo].[Vorod_mali] (
     [code] numeric(18, 0) NOT NULL,
     [name] nvarchar(200) NULL,
@@ -186,6 +191,27 @@ CREATE TABLE [dbo].[Vorod_mali] (
     [a40] bit NOT NULL DEFAULT ((0)),
     [a41] bit NOT NULL DEFAULT ((0)),
     [a42] bit NOT NULL DEFAULT ((0)),
+    [taraz_hasab_v] bit NOT NULL DEFAULT ((0)),
+    [taraz_j] bit NOT NULL DEFAULT ((0)),
+    [daryaft] bit NOT NULL DEFAULT ((0)),
+    [nage] bit NOT NULL DEFAULT ((0)),
+    [vosol] bit NOT NULL DEFAULT ((0)),
+    [odat] bit NOT NULL DEFAULT ((0)),
+    [aval_sandog] bit NOT NULL DEFAULT ((0)),
+    [aval_bank] bit NOT NULL DEFAULT ((0)),
+    [aval_bargashti] bit NOT NULL DEFAULT ((0)),
+    [sarrasid] bit NOT NULL DEFAULT ((0)),
+    [asnad_daryafti] bit NOT NULL DEFAULT ((0)),
+    [gofl_shabake] bit NOT NULL DEFAULT ((0)),
+    [bank] bit NOT NULL DEFAULT ((0)),
+    [gozaresh_shora] bit NOT NULL DEFAULT ((0)),
+    [asnad_batafkik] bit NOT NULL DEFAULT ((0)),
+    [tavizcode] bit NOT NULL DEFAULT ((0)),
+    [copycode] bit NOT NULL DEFAULT ((0)),
+    [daramad] bit NOT NULL DEFAULT ((0)),
+    [morordaramad] bit NOT NULL DEFAULT ((0)),
+    [RizDaramad] bit NOT NULL DEFAULT ((0)),
+    [system_Mali] bit NOT NULL DEFAULT ((0)),
     [NomayeshFish] int NOT NULL DEFAULT ((0)),
     [fish] bit NOT NULL DEFAULT ((0)),
     CONSTRAINT [PK_Vorod_mali] PRIMARY KEY ([code])
@@ -193,7 +219,7 @@ CREATE TABLE [dbo].[Vorod_mali] (
 GO
 
 -- calriro's village-module rights (Form_Main_mali_a1.12.vb reads columns 3 to 44 by position as
--- booleans, like Vorod_mali).
+-- booleans, like Vorod_mali, and the flags after a42 by name).
 CREATE TABLE [dbo].[Vorod_dehyari] (
     [code] numeric(18, 0) NOT NULL,
     [name] nvarchar(200) NULL,
@@ -240,7 +266,46 @@ CREATE TABLE [dbo].[Vorod_dehyari] (
     [a40] bit NOT NULL DEFAULT ((0)),
     [a41] bit NOT NULL DEFAULT ((0)),
     [a42] bit NOT NULL DEFAULT ((0)),
+    [taraz_hasab_v] bit NOT NULL DEFAULT ((0)),
+    [taraz_j] bit NOT NULL DEFAULT ((0)),
+    [daryaft] bit NOT NULL DEFAULT ((0)),
+    [nage] bit NOT NULL DEFAULT ((0)),
+    [vosol] bit NOT NULL DEFAULT ((0)),
+    [odat] bit NOT NULL DEFAULT ((0)),
+    [aval_sandog] bit NOT NULL DEFAULT ((0)),
+    [aval_bank] bit NOT NULL DEFAULT ((0)),
+    [aval_bargashti] bit NOT NULL DEFAULT ((0)),
+    [sarrasid] bit NOT NULL DEFAULT ((0)),
+    [asnad_daryafti] bit NOT NULL DEFAULT ((0)),
+    [gozaresh_shora] bit NOT NULL DEFAULT ((0)),
+    [asnad_batafkik] bit NOT NULL DEFAULT ((0)),
+    [budje_g] bit NOT NULL DEFAULT ((0)),
+    [budje_ms_d] bit NOT NULL DEFAULT ((0)),
+    [budje_ms_h_j] bit NOT NULL DEFAULT ((0)),
+    [budje_ms_h_o] bit NOT NULL DEFAULT ((0)),
+    [budje_ms_s] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_d] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_h_d] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_h_o] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_p_d] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_p_h_j] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_p_h_o] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_p_s] bit NOT NULL DEFAULT ((0)),
+    [budje_mt_s] bit NOT NULL DEFAULT ((0)),
+    [budje_p_d] bit NOT NULL DEFAULT ((0)),
+    [budje_p_h_j] bit NOT NULL DEFAULT ((0)),
+    [budje_p_h_o] bit NOT NULL DEFAULT ((0)),
+    [budje_p_s] bit NOT NULL DEFAULT ((0)),
     CONSTRAINT [PK_Vorod_dehyari] PRIMARY KEY ([code])
+)
+GO
+
+-- The integrated system's users (Fensaro's Frm_tarif_karbar_yekparche: code, name, password).
+CREATE TABLE [dbo].[vorod_yekparche] (
+    [code] numeric(18, 0) NOT NULL,
+    [name] nvarchar(200) NULL,
+    [ramze] nvarchar(200) NULL,
+    CONSTRAINT [PK_vorod_yekparche] PRIMARY KEY ([code])
 )
 GO
 
