@@ -65,13 +65,19 @@ CREATE TABLE [dbo].[dehyari] (
 )
 GO
 
+-- In the column order of SelbeTo's dtIdDeh (Frm_main.3.vb), which SqlBulkCopy writes by position.
 CREATE TABLE [dbo].[dehyarientekab] (
-    [code_dy] nvarchar(50) NULL,
+    [Id] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [SabtOs] bit NULL,
+    [SabtSh] bit NULL,
+    [SabtBa] bit NULL,
+    [SabtDa] bit NULL,
+    [SabtDy] bit NULL,
     [Sath] nvarchar(50) NULL
 )
 GO
@@ -227,16 +233,17 @@ GO
 -- Views the code reads but never creates or writes, written from their callers where the
 -- code does not: a view over the table it shows (b) with the further columns the callers read.
 
--- The villages of the report scope chosen in SelbeTo (dehyarientekab, session Id) with the names of
--- their province, county, district and rural district (read here by three-part name).
+-- Every village with the names of its province, county, district and rural district: SelbeTo's
+-- scope picker (Frm_EntakhabGozareshDehyari1) lists from it the villages not yet in
+-- dehyarientekab, and frm_main.4.vb reads it by three-part name for the whole list.
 CREATE VIEW [dbo].[dehyariShow] AS
-SELECT d.*, e.Id, e.Sath,
+SELECT d.*,
        (SELECT TOP (1) o.name_a FROM dbo.Ostan AS o WHERE o.code_a = d.code_a) AS name_a,
        (SELECT TOP (1) s.name_sh FROM dbo.shahrastan AS s WHERE s.code_a = d.code_a AND s.code_sh = d.code_sh) AS name_sh,
        (SELECT TOP (1) b.name_b FROM dbo.bakhsh AS b WHERE b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b) AS name_b,
        (SELECT TOP (1) a.name_da FROM dbo.dahastan AS a WHERE a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b
             AND a.code_da = d.code_da) AS name_da
-FROM dbo.dehyari AS d INNER JOIN dbo.dehyarientekab AS e ON e.code_a = d.code_a AND e.code_sh = d.code_sh AND e.code_b = d.code_b AND e.code_da = d.code_da AND e.code_dy = d.code_dy
+FROM dbo.dehyari AS d
 GO
 
 CREATE VIEW [dbo].[bakhshshow] AS
