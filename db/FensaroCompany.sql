@@ -4435,7 +4435,17 @@ CREATE TABLE [dbo].[soratVazyat2] (
 )
 GO
 
+-- Bravara's audit trail (ClsFunction.Amalkard's insert; calriro deletes a village's rows by code_dy).
 CREATE TABLE [dbo].[Table_Amalkard] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [IdKarbar] nvarchar(50) NULL,
+    [Tarikh] nvarchar(10) NULL,
+    [Saat] nvarchar(20) NULL,
+    [Amal] nvarchar(100) NULL,
+    [NameSystem] nvarchar(100) NULL,
+    [NameForm] nvarchar(200) NULL,
+    [Sharh] nvarchar(max) NULL,
+    [Sharh2] nvarchar(max) NULL,
     [code_dy] nvarchar(50) NULL
 )
 GO
