@@ -1286,15 +1286,18 @@ GO
 -- ---------------------------------------------------------------------------------------------
 
 -- The villages of the report scope chosen in SelbeTo (CalriRoRADSys.dbo.dehyarientekab, session Id)
--- with the names of their province, county, district and rural district.
+-- with the names of their province, county, district and rural district. A scope row names a
+-- province, county, district, rural district or village: its Sabt* flags tell which codes it fixes.
 CREATE VIEW [dbo].[dehyariShow] AS
-SELECT d.*, e.Id, e.Sath,
+SELECT d.*, e.Id, e.Sath, e.SabtOs, e.SabtSh, e.SabtBa, e.SabtDa, e.SabtDy,
        (SELECT TOP (1) o.name_a FROM CalriRoRADSys.dbo.Ostan AS o WHERE o.code_a = d.code_a) AS name_a,
        (SELECT TOP (1) s.name_sh FROM CalriRoRADSys.dbo.shahrastan AS s WHERE s.code_a = d.code_a AND s.code_sh = d.code_sh) AS name_sh,
        (SELECT TOP (1) b.name_b FROM CalriRoRADSys.dbo.bakhsh AS b WHERE b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b) AS name_b,
        (SELECT TOP (1) a.name_da FROM CalriRoRADSys.dbo.dahastan AS a WHERE a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b
             AND a.code_da = d.code_da) AS name_da
-FROM dbo.dehyari AS d INNER JOIN CalriRoRADSys.dbo.dehyarientekab AS e ON e.code_a = d.code_a AND e.code_sh = d.code_sh AND e.code_b = d.code_b AND e.code_da = d.code_da AND e.code_dy = d.code_dy
+FROM dbo.dehyari AS d INNER JOIN CalriRoRADSys.dbo.dehyarientekab AS e ON e.code_a = d.code_a
+     AND (e.SabtSh = 0 OR e.code_sh = d.code_sh) AND (e.SabtBa = 0 OR e.code_b = d.code_b)
+     AND (e.SabtDa = 0 OR e.code_da = d.code_da) AND (e.SabtDy = 0 OR e.code_dy = d.code_dy)
 GO
 
 -- Every account of Coding with the codes and names of the levels above it (SelbeTo's account
