@@ -394,6 +394,13 @@ public sealed partial class Engine
         if (IsNumOrBit(tb) && ta.IsString) return (ToNum(ea, a, tb), b);
         if (ta.IsDate && tb.IsString) return (a, ToDate(eb, b));
         if (tb.IsDate && ta.IsString) return (ToDate(ea, a), b);
+        // decimals are kept as binary floating point: compare them at their decimal scale
+        int sc = Math.Max(ta.IsDecimal ? ta.Scale : 0, tb.IsDecimal ? tb.Scale : 0);
+        if (sc > 0 && !ta.IsApprox && !tb.IsApprox)
+        {
+            if (!(Unparen(ea) is Literal)) a = $"round({a}, {sc})";
+            if (!(Unparen(eb) is Literal)) b = $"round({b}, {sc})";
+        }
         return (a, b);
     }
 
