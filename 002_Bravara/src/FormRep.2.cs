@@ -97,7 +97,7 @@ namespace Bravara
 
             barcodeWriter1.Format = ZXing.BarcodeFormat.QR_CODE;
 
-            ZXing.IBarcodeWriter barcodeWriter = barcodeWriter1;
+            ZXing.BarcodeWriter barcodeWriter = barcodeWriter1;
 
             // When Id is "0", no barcode, signers or image are loaded. The report still binds to
             // the permit tables filled above.
@@ -205,7 +205,7 @@ namespace Bravara
             }
 
             t.SetDataSource(p);
-            Miritor.rep_set.seting(t);
+            calriro.rep_set.seting(t);
             // The selection formula puts Id in unquoted, so Id must be numeric here. code_dy is
             // quoted and trimmed, to match the parameter used in the SQL filters.
             t.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;

@@ -3,8 +3,8 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using Fensaro;
-using Calriro;
 using Miritor;
+using set_data = Miritor.set_data;
 using FarsiMessageBox;
 
 namespace Bravara

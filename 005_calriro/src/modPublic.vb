@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 ''' Program-wide shared state. Every form reads and writes these same fields, so a value set in one
 ''' place is seen everywhere.
 ''' </summary>
-Module modPublic
+Public Module modPublic
     ''' <summary>
     ''' Created with no connection string, which must be set before Open. All callers share this one
     ''' instance.
@@ -62,4 +62,19 @@ Module modPublic
     Public DastrasiKarbaranJadid As Boolean = False
     Public sal99 As Boolean = False
     Public FrmFont As String = "Tahoma"
+    ''' <summary>The program folder (set_data.buffer), for the forms that name it alone.</summary>
+    Public ReadOnly Property buffer As String
+        Get
+            Return set_data.buffer
+        End Get
+    End Property
+    ''' <summary>The chosen fiscal year (set_data.salmali), for the forms that name it alone.</summary>
+    Public Property salmali As Integer
+        Get
+            Return set_data.salmali
+        End Get
+        Set(ByVal value As Integer)
+            set_data.salmali = value
+        End Set
+    End Property
 End Module
