@@ -11,6 +11,7 @@ public sealed class Server
 {
     public string DataDir;
     readonly object gate = new();
+    public string ScriptsDir; // db/ scripts folder (--scripts), for databases made on demand
     public int SchemaVersion; // bumped by any DDL, so sessions drop cached catalog data
     public bool Verbose = Environment.GetEnvironmentVariable("SQLSTANDIN_LOG") == "1";
 

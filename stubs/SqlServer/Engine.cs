@@ -49,7 +49,7 @@ public sealed partial class Engine : IDisposable
     // ------------------------------------------------------------ databases of the session
     public void Open(string db)
     {
-        var canon = Srv.CanonicalName(db) ?? throw new SqlError(4060, 11, $"Cannot open database \"{db}\" requested by the login. The login failed.");
+        var canon = Srv.CanonicalName(db) ?? (Program.CreateOnDemand(Srv, db) ? Srv.CanonicalName(db) : null) ?? throw new SqlError(4060, 11, $"Cannot open database \"{db}\" requested by the login. The login failed.");
         var path = Srv.FileOf(canon);
         var c = Srv.Open(path);
         Conn?.Dispose();
@@ -58,7 +58,7 @@ public sealed partial class Engine : IDisposable
 
     public void ChangeDb(string db)
     {
-        var canon = Srv.CanonicalName(db) ?? throw new SqlError(911, 16, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
+        var canon = Srv.CanonicalName(db) ?? (Program.CreateOnDemand(Srv, db) ? Srv.CanonicalName(db) : null) ?? throw new SqlError(911, 16, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
         if (canon == Db) return;
         if (TranCount > 0) throw new SqlError(3902, 16, "The stand-in cannot change database inside a transaction.");
         var old = Db;

@@ -83,9 +83,12 @@ public static class Program
 
     static readonly Regex Go = new(@"^\s*GO\s*(--.*)?$", RegexOptions.IgnoreCase | RegexOptions.Multiline);
 
-    /// <summary>Creates each database db/NAME.sql describes, when it does not exist yet.</summary>
+    /// <summary>Creates each database db/NAME.sql describes, when it does not exist yet; then runs again
+    /// the batches that failed (a view may name a database whose script comes later), while any succeeds.</summary>
     static void RunScripts(Server srv, string dir)
     {
+        srv.ScriptsDir = dir;
+        var failed = new List<(string name, string file, string batch)>();
         foreach (var file in Directory.GetFiles(dir, "*.sql").OrderBy(f => f, StringComparer.Ordinal))
         {
             var name = Path.GetFileNameWithoutExtension(file);
@@ -93,7 +96,39 @@ public static class Program
             using var eng = new Engine(srv, 1) { W = new TokenWriter() };
             eng.Open("master");
             eng.CreateDatabaseFile(name);
+            failed.AddRange(RunScript(eng, name, file).Select(b => (name, file, b)));
+        }
+        while (failed.Count > 0)
+        {
+            var still = new List<(string, string, string)>();
+            foreach (var g in failed.GroupBy(f => (f.name, f.file)))
+            {
+                using var eng = new Engine(srv, 1) { W = new TokenWriter() };
+                still.AddRange(RunScript(eng, g.Key.name, g.Key.file, g.Select(f => f.batch).ToList()).Select(b => (g.Key.name, g.Key.file, b)));
+            }
+            if (still.Count == failed.Count) break;
+            failed = still;
+        }
+    }
+
+    /// <summary>Creates database NAME (e.g. a company database's attachments database `&lt;company&gt;Image`)
+    /// from the script whose name NAME ends with after a database that exists (db/FensaroCompanyImage.sql
+    /// for `XImage`), when a client asks for NAME and it does not exist.</summary>
+    public static bool CreateOnDemand(Server srv, string name)
+    {
+        if (srv.ScriptsDir == null || string.IsNullOrEmpty(name)) return false;
+        lock (srv.ScriptsDir)
+        {
+            if (srv.CanonicalName(name) != null) return true;
+            const string suffix = "Image";
+            if (!name.EndsWith(suffix, StringComparison.OrdinalIgnoreCase) || srv.CanonicalName(name.Substring(0, name.Length - suffix.Length)) == null) return false;
+            var file = Path.Combine(srv.ScriptsDir, "FensaroCompany" + suffix + ".sql");
+            if (!File.Exists(file)) return false;
+            using var eng = new Engine(srv, 1) { W = new TokenWriter() };
+            eng.Open("master");
+            eng.CreateDatabaseFile(name);
             RunScript(eng, name, file);
+            return true;
         }
     }
 
@@ -111,24 +146,26 @@ public static class Program
         {
             using var eng = new Engine(srv, 1) { W = new TokenWriter() };
             eng.Open(name);
-            return RunScript(eng, Path.GetFileNameWithoutExtension(script), script) == 0 ? 0 : 1;
+            return RunScript(eng, Path.GetFileNameWithoutExtension(script), script).Count == 0 ? 0 : 1;
         }
         finally { srv.Unregister(name); }
     }
 
-    static int RunScript(Engine eng, string name, string file)
+    /// <summary>Runs a script's batches (or the given ones of it) in database NAME; returns those that failed.</summary>
+    static List<string> RunScript(Engine eng, string name, string file, List<string> only = null)
     {
         {
             eng.Open(eng.Srv.CanonicalName(name) ?? eng.Db);
-            int ok = 0, failed = 0;
-            foreach (var batch in Go.Split(File.ReadAllText(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)))
+            int ok = 0; var failed = new List<string>();
+            foreach (var batch in only ?? Go.Split(File.ReadAllText(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)).ToList())
             {
                 try { eng.RunBatch(batch); ok++; }
-                catch (SqlError e) { failed++; Console.Error.WriteLine($"{Path.GetFileName(file)}: error {e.Number}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
-                catch (Exception e) { failed++; Console.Error.WriteLine($"{Path.GetFileName(file)}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
+                catch (SqlError e) { failed.Add(batch); Console.Error.WriteLine($"{Path.GetFileName(file)}: error {e.Number}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
+                catch (Exception e) { failed.Add(batch); Console.Error.WriteLine($"{Path.GetFileName(file)}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
                 eng.W.Buf.SetLength(0);
             }
-            Console.Error.WriteLine($"database {name} created from {Path.GetFileName(file)}: {ok} batches ran, {failed} failed");
+            Console.Error.WriteLine(only == null ? $"database {name} created from {Path.GetFileName(file)}: {ok} batches ran, {failed.Count} failed"
+                : $"database {name}: {ok} of the {only.Count} batches that failed ran on retry");
             return failed;
         }
     }
