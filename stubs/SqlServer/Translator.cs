@@ -262,7 +262,11 @@ public sealed partial class Engine
                         QualifiedJoinType.LeftOuter => "LEFT JOIN", QualifiedJoinType.RightOuter => "RIGHT JOIN",
                         QualifiedJoinType.FullOuter => "FULL JOIN", _ => "JOIN"
                     };
-                    return $"{l} {kind} {r} ON {TBool(qj.SearchCondition, scope)}";
+                    var on = TBool(qj.SearchCondition, scope);
+                    // A RIGHT JOIN B as B LEFT JOIN A: SQLite builds no automatic index for the right side of
+                    // a RIGHT JOIN, so each row of B would scan the whole of A (the accounting views join so)
+                    if (kind == "RIGHT JOIN") return $"{r} LEFT JOIN {(qj.FirstTableReference is JoinTableReference ? "(" + l + ")" : l)} ON {on}";
+                    return $"{l} {kind} {r} ON {on}";
                 }
             case UnqualifiedJoin uj:
                 {
