@@ -1,0 +1,21 @@
+Imports System.Data.SqlClient
+Imports Fensaro
+
+''' <summary>
+''' What the start leaves once the licence check has passed: the connections set_data holds, to the
+''' SQL Server stand-in (127.0.0.1) with the system database Fensaro_Sys and the company database
+''' FensaroCompany.
+''' </summary>
+Module SignedIn
+    Sub Connect()
+        Dim login As String = "user id=fensaro; password="
+        If set_data.con_Sys.State <> ConnectionState.Open Then
+            set_data.con_Sys.ConnectionString = "server=127.0.0.1; database=Fensaro_Sys; " & login
+            set_data.con_Sys.Open()
+        End If
+        If set_data.con.State <> ConnectionState.Open Then
+            set_data.con.ConnectionString = "server=127.0.0.1; database=FensaroCompany; " & login
+            set_data.con.Open()
+        End If
+    End Sub
+End Module
