@@ -1,6 +1,8 @@
 Imports System.Data.SqlClient
 Imports Fensaro
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What the start leaves once the licence check has passed: the connections set_data holds, to the
 ''' SQL Server stand-in (127.0.0.1) with the system database Fensaro_Sys and the company database
