@@ -112,7 +112,7 @@ Partial Public Class Frm_ListMostariyan
     End Sub
 
 
-    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
 
 
         Dim k As New DataTable, sda As SqlDataAdapter
@@ -131,7 +131,7 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
         Dim k As New DataTable, sda As SqlDataAdapter
         sda = New SqlDataAdapter("select Id from Table_Moshtariyan where IdAsli='" & Val(TId.Text) & "'   ", cone)
         sda.Fill(k)
@@ -149,11 +149,11 @@ Partial Public Class Frm_ListMostariyan
         tt12.SelectionStart = Len(tt12.Text)
     End Sub
 
-    Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles ToolStripButton5.Click
         Frm_ListMostariyanUpdate.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
         Frm_ListMostariyanSharhKoli.ShowDialog()
 
     End Sub
@@ -162,7 +162,7 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs) Handles ToolStripButton7.Click
         Dim k As New DataTable, sda As SqlDataAdapter
         sda = New SqlDataAdapter("select Id from Table_Moshtariyan where IdAsli='" & Val(TId.Text) & "'  ", cone)
         sda.Fill(k)
@@ -265,7 +265,7 @@ Partial Public Class Frm_ListMostariyan
         End If
     End Sub
 
-    Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles ToolStripButton8.Click
 
 
         Dim k As New DataTable, sda As SqlDataAdapter
@@ -285,7 +285,7 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         db_m_show()
 
     End Sub
@@ -326,7 +326,7 @@ Partial Public Class Frm_ListMostariyan
         End Try
     End Sub
 
-    Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs) Handles ToolStripButton9.Click
         If DataGridView1.RowCount < 1 Then
 
         Else
@@ -336,7 +336,7 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ToolStripButton10_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton10_Click(sender As Object, e As EventArgs) Handles ToolStripButton10.Click
         Dim dt As New DataTable, sda As SqlDataAdapter
         Dim str As String = ""
         If ComboBox1.SelectedIndex = 1 Then
@@ -363,13 +363,13 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs) Handles ToolStripButton11.Click
         Frm_ListMostariyanSms.ShowDialog()
         ' ShowDialog blocks until the SMS form closes, so the list is reloaded only after that.
         db_m_show()
     End Sub
 
-    Private Sub ToolStripButton12_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton12_Click(sender As Object, e As EventArgs) Handles ToolStripButton12.Click
         Dim dt As New DataTable, sda As SqlDataAdapter
         Dim str As String = ""
         If ComboBox1.SelectedIndex = 1 Then
@@ -397,7 +397,7 @@ Partial Public Class Frm_ListMostariyan
 
     End Sub
 
-    Private Sub ToolStripButton13_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton13_Click(sender As Object, e As EventArgs) Handles ToolStripButton13.Click
 
         ' Only user types 1, 2, 4 and 7 from the login form may open this print. An empty value
         ' gives Val 0 and is rejected.

@@ -3,7 +3,7 @@ Partial Public Class Frm_tanzimatFensaro1
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Me.Close()
     End Sub
 

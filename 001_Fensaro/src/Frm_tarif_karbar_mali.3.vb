@@ -14,7 +14,7 @@ Partial Public Class Frm_tarif_karbar_mali
     ''' Reloads the user for the code in TextBox1. Every path ends with DataGridView2 emptied, the
     ''' DataGridView1 selection dropped and CheckBox1 unchecked, even after a successful load.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
         ' Val returns a Double, so any code above fifteen nines empties the box. The text is then
         ' "", so this same call continues into the empty-code branch below.

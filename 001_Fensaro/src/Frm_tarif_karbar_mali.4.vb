@@ -335,7 +335,7 @@ Partial Public Class Frm_tarif_karbar_mali
     ''' Only digits and Backspace pass through unchanged. Text pasted into the box does not raise
     ''' KeyPress, so it is not filtered here.
     ''' </summary>
-    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         If Not IsNumeric(e.KeyChar) And (e.KeyChar <> vbBack) Then
             e.KeyChar = ""
         End If

@@ -10,7 +10,7 @@ Partial Public Class Frm_tarif_karbar_mali
     ''' one group matches. A name that matches no group changes no flag, yet the grid ticks are
     ''' still rewritten below.
     ''' </summary>
-    Private Sub CheckBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.Click
         If CheckBox1.Checked = False Then
 
             ' When DataGridView2 has rows, both grids must have a current row. CurrentRow is read
@@ -282,23 +282,23 @@ Partial Public Class Frm_tarif_karbar_mali
 
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         sabt()
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         Me.ne()
     End Sub
 
-    Private Sub BindingNavigatorDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindingNavigatorDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BindingNavigatorDeleteItem.Click
         del()
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Me.Close()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
     End Sub
 ''' <summary>
@@ -464,7 +464,7 @@ If CheckBox4.Checked = False Then
         End If
     End Sub
 
-    Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
         EntakhabHame()
     End Sub
 
@@ -472,7 +472,7 @@ If CheckBox4.Checked = False Then
     ''' The Space key is routed here as well as Click. Because EntakhabHame depends only on Checked,
     ''' a second run for the same key press gives the same flags and ticks.
     ''' </summary>
-    Private Sub CheckBox4_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox4_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox4.KeyUp
         If e.KeyCode = Keys.Space Then
             EntakhabHame()
         End If

@@ -7,7 +7,7 @@ Public Class Frm_test_karbar
 
 
     End Sub
-    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = Me.Button1
         End If

@@ -451,7 +451,7 @@ Partial Public Class Frm_vorod
         End Try
     End Sub
 
-    Private Sub t1_Leave(sender As Object, e As EventArgs)
+    Private Sub t1_Leave(sender As Object, e As EventArgs) Handles t1.Leave
 
     End Sub
 
