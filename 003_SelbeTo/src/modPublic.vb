@@ -6,11 +6,11 @@ Public Module modPublic
     Public objDbfunctions As New ClsFunction
     ''' <summary>The scope session the reports filter on; "0" when none is chosen.</summary>
     Public IdDeh As String = "0"
-    Public IdO As String = "0"
-    Public IdSh As String = "0"
-    Public IdB As String = "0"
-    Public IdD As String = "0"
-    Public IdA As String = "0"
+    Public IdO As String = ""
+    Public IdSh As String = ""
+    Public IdB As String = ""
+    Public IdD As String = ""
+    Public IdA As String = ""
     ''' <summary>The rows of the chosen scope, bulk-copied to the server (columns added at start).</summary>
     Public dtIdDeh As New DataTable
     ''' <summary>True when the main program opens the reports for an independent consolidation.</summary>

@@ -10,6 +10,5 @@ Partial Class Form_search_sanad
     Public code_t12 As String = ""
     Public code_t2 As String = ""
     Public code_t22 As String = ""
-    Public db_show_k As String = ""
     Public noe As String = ""
 End Class

@@ -3,5 +3,4 @@ Partial Class Form_Gabz_Anbar_riyali_amvalSanad1
     Public con_Sys As String = ""
     Public databaseName As String = ""
     Public DatabaseNameAnbar As String = ""
-    Public set_narmafzar As String = ""
 End Class
