@@ -4,7 +4,7 @@ Imports Fensaro
 
 Public Class SignInTests
     ' The program's default form instances (My.Forms), as its own code reaches them.
-    Private Shared Function DefaultForm(name As String) As Form
+    Friend Shared Function DefaultForm(name As String) As Form
         Dim asm As Assembly = GetType(Frm_vorod).Assembly
         Dim forms As Object = asm.GetType("Fensaro.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
         Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
