@@ -167,7 +167,7 @@ out:
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim today As String = DateShamsi()
-        info = ClassGetDateServer.GetNetRemoteTOD(set_data.ServerName)
+        info = Fensaro.ClassGetDateServer.GetNetRemoteTOD(set_data.ServerName)
         ' Pads minutes and seconds to two digits, so the clock shows 9:05:07 rather than 9:5:7.
         ' Concatenating 0 with the number yields the text "07". The hour is not padded.
         If info.Second < 10 Then

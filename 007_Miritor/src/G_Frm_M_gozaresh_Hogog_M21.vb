@@ -906,7 +906,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
         Dim name_mah_3 As String = ""
         Dim dt_amzakon As New DataTable
         Dim date_roze_hesab As String
-        date_roze_hesab = Trim(G_Frm_M_gozaresh_Hogog2.t1.Text) & "/" & calriro.DateFunction.set_mah(Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex)).ToString & "/01"
+        date_roze_hesab = Trim(G_Frm_M_gozaresh_Hogog2.t1.Text) & "/" & DateFunction.set_mah(Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex)).ToString & "/01"
         date_roze_hesab = set_data.date_roze
 
         dt_amzakon = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & date_roze_hesab & "' and date_ta>='" & date_roze_hesab & "' and amzakonade=N'اول'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
