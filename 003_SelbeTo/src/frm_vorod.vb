@@ -4,9 +4,7 @@ Imports System.Data.SqlClient
 Public Class Frm_vorod
     Private Encryptor As New Encrypt()
     Public code_karbar As Integer
-    Private Declare Function GetVolumeInformation Lib "Kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, _
-ByVal nVolumeNameSize As Integer, ByRef lpVolumeSerialNumber As Integer, ByRef lpMaximumComponentLength As Integer, ByRef lpFileSystemFlags As Integer, _
-ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Integer) As Integer
+    ' GetVolumeInformation: Fensaro's VolumeSerial (the licence's volume serial, also where kernel32 is missing).
     Public sting1 As String
     Public buffer As String
     Private Const vbAPINull As Integer = 0
