@@ -1,7 +1,6 @@
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
-Imports calriro.rep_set
 Imports CrystalDecisions.CrystalReports.Engine
 
 Partial Public Class Form_DarkhastKharid1

@@ -1,4 +1,3 @@
-Imports Fensaro
 Imports calriro
 Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
     Inherits System.Windows.Forms.Form

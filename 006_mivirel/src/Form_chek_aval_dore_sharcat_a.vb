@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient.SqlCommand
 Imports System.Globalization
 Imports System.Data
 Imports System.Data.SqlClient

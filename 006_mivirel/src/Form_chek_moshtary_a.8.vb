@@ -1,6 +1,5 @@
 Imports Janus.Windows.GridEX
 Imports System.Globalization
-Imports calriro.rep_set
 Imports Chekad.modPublic
 Partial Public Class Form_chek_moshtary_a
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,4 @@
 Imports calriro
-Imports calriro.rep_set
 Imports calriro.modPublic
 Partial Public Class Form_gozarsh_amval
     Inherits System.Windows.Forms.Form

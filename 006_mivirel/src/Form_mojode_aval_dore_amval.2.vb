@@ -321,7 +321,7 @@ Partial Public Class Form_mojode_aval_dore_amval
 
 
         Dim report As New mojode_a_d_amval
-        rep_set.seting(report)
+        calriro.rep_set.seting(report)
 
         report.SetParameterValue("TadadAshar", TadadAshar)
         report.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
