@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Form_kardaks_kalaa1: a form other forms open; it holds the controls and values they set and read.
 ''' </summary>
-Public Class Form_kardaks_kalaa1
+Partial Public Class Form_kardaks_kalaa1
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents TextBox6 As TextBox

@@ -1,0 +1,93 @@
+Imports System.Data.SqlClient
+
+Partial Public Class Form_kardaks_kalaa1
+
+    ' Every stock movement of one item in one warehouse, as the kardaks_kala view gathers them;
+    ' the kinds that take stock out of the warehouse.
+    Private Shared ReadOnly NoeKhoroj As Integer() = {6, 7, 8, 9, 10, 16}
+
+    ''' <summary>Clears what the previous item left so the next card starts empty.</summary>
+    Public Sub new1()
+        TextBox1.Text = "" : TextBox4.Text = "" : TextBox6.Text = "" : TextBox7.Text = ""
+        TextBox10.Text = "" : TextBox11.Text = "" : TextBox13.Text = ""
+        c_g_k = "" : c_m_k = "" : t_m = "" : m_v_m = "" : m_k_m = ""
+        st1 = "" : st2 = "" : st3 = "" : st4 = ""
+        NoeKalaAsli = 0
+        showprint = False
+    End Sub
+
+    ''' <summary>
+    ''' Builds the stock card of item c_g_k/c_m_k in warehouse TextBox6 up to the date in TextBox13
+    ''' (all dates when empty) into the kardaks table, valuing stock at its moving average, and leaves
+    ''' the closing quantity, unit value and total in t_m, m_v_m and m_k_m.
+    ''' </summary>
+    Public Sub kardaks()
+        Dim tarikh As String = Trim(TextBox13.Text)
+        If tarikh = "" Then tarikh = "9999/99/99"
+        Dim cmd As New SqlCommand(" select code_f,r,Expr2,date,tadad,mablag_vahad from kardaks_kala where salmali=@salmali and code_a=@code_a and code_k_g=@code_k_g and code_k_k=@code_k_k and date<=@date order by date,Expr2,code_f,r", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@salmali", Val(codesalmali))
+        cmd.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
+        cmd.Parameters.AddWithValue("@code_k_g", Val(c_g_k))
+        cmd.Parameters.AddWithValue("@code_k_k", Val(c_m_k))
+        cmd.Parameters.AddWithValue("@date", tarikh)
+        Dim dt As New DataTable
+        Dim da As New SqlDataAdapter(cmd)
+        da.Fill(dt)
+
+        Dim hazf As New SqlCommand(" delete from kardaks", Form_voroda.con)
+        If Form_voroda.con.State <> ConnectionState.Open Then Form_voroda.con.Open()
+        hazf.ExecuteNonQuery()
+
+        Dim mojodi As Double = 0, arzesh As Double = 0
+        For Each row As DataRow In dt.Rows
+            Dim noe As Integer = CInt(Val(row("Expr2").ToString))
+            Dim tadad As Double = Val(row("tadad").ToString)
+            Dim miyangin As Double = If(mojodi <> 0, arzesh / mojodi, 0)
+            Dim t_v As Double = 0, g_v As Double = 0, t_s As Double = 0, g_s As Double = 0
+            If Array.IndexOf(NoeKhoroj, noe) >= 0 Then
+                t_s = tadad : g_s = miyangin
+                mojodi -= tadad : arzesh -= tadad * miyangin
+            Else
+                ' A receipt by quantity only comes in at the value the stock already has.
+                t_v = tadad : g_v = Val(row("mablag_vahad").ToString)
+                If g_v = 0 Then g_v = miyangin
+                mojodi += tadad : arzesh += tadad * g_v
+            End If
+            Dim sabt As New SqlCommand(" insert into kardaks (salmali,code_f,r,noe,date,code_a,code_k_g,code_k_k,t_v,g_v,g_v_k,t_s,g_s_v,g_s_k,t_m,g_m_v,g_m_k,Kala) values (@salmali,@code_f,@r,@noe,@date,@code_a,@code_k_g,@code_k_k,@t_v,@g_v,@g_v_k,@t_s,@g_s_v,@g_s_k,@t_m,@g_m_v,@g_m_k,@Kala)", Form_voroda.con)
+            sabt.Parameters.AddWithValue("@salmali", Val(codesalmali))
+            sabt.Parameters.AddWithValue("@code_f", Val(row("code_f").ToString))
+            sabt.Parameters.AddWithValue("@r", Val(row("r").ToString))
+            sabt.Parameters.AddWithValue("@noe", noe.ToString)
+            sabt.Parameters.AddWithValue("@date", Trim(row("date").ToString))
+            sabt.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
+            sabt.Parameters.AddWithValue("@code_k_g", Val(c_g_k))
+            sabt.Parameters.AddWithValue("@code_k_k", Val(c_m_k))
+            sabt.Parameters.AddWithValue("@t_v", t_v)
+            sabt.Parameters.AddWithValue("@g_v", g_v)
+            sabt.Parameters.AddWithValue("@g_v_k", t_v * g_v)
+            sabt.Parameters.AddWithValue("@t_s", t_s)
+            sabt.Parameters.AddWithValue("@g_s_v", g_s)
+            sabt.Parameters.AddWithValue("@g_s_k", t_s * g_s)
+            sabt.Parameters.AddWithValue("@t_m", mojodi)
+            sabt.Parameters.AddWithValue("@g_m_v", If(mojodi <> 0, arzesh / mojodi, 0))
+            sabt.Parameters.AddWithValue("@g_m_k", arzesh)
+            sabt.Parameters.AddWithValue("@Kala", NoeKalaAsli = 0)
+            sabt.ExecuteNonQuery()
+        Next
+        t_m = mojodi.ToString
+        m_v_m = If(mojodi <> 0, arzesh / mojodi, 0).ToString
+        m_k_m = arzesh.ToString
+    End Sub
+
+    ''' <summary>Rebuilds the whole card of the chosen goods item before it is shown.</summary>
+    Public Sub BazsaziKala()
+        NoeKalaAsli = 0
+        kardaks()
+    End Sub
+
+    ''' <summary>Rebuilds the whole card of the chosen asset before it is shown.</summary>
+    Public Sub BazsaziAmval()
+        NoeKalaAsli = 1
+        kardaks()
+    End Sub
+End Class
