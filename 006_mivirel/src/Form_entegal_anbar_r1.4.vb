@@ -407,23 +407,23 @@ Partial Public Class Form_entegal_anbar_r1
             If Not Group(idx) = 0 Then
                 Select Case idx
                     Case 1 : _
-                       Temp = Temp + Three(Group(idx)) + " تريليون" : _
+                       Temp = Temp + Form_entegal_anbar_m.Three(Group(idx)) + " تريليون" : _
                        C = True
                     Case 2 : _
                        Temp = Temp + IIf(C, " و ", "") + _
-                       Three(Group(idx)) + " ميليارد" : _
+                       Form_entegal_anbar_m.Three(Group(idx)) + " ميليارد" : _
                        C = True
                     Case 3 : _
                        Temp = Temp + IIf(C, " و ", "") + _
-                       Three(Group(idx)) + " ميليون" : _
+                       Form_entegal_anbar_m.Three(Group(idx)) + " ميليون" : _
                        C = True
                     Case 4 : _
                        Temp = Temp + IIf(C, " و ", "") + _
-                       Three(Group(idx)) + " هزار" : _
+                       Form_entegal_anbar_m.Three(Group(idx)) + " هزار" : _
                        C = True
                     Case 5 : _
                        Temp = Temp + IIf(C, " و ", "") + _
-                       Three(Group(idx))
+                       Form_entegal_anbar_m.Three(Group(idx))
                 End Select
 
             End If
