@@ -10,7 +10,7 @@ Partial Public Class Form_kardaks_kalaa1
     Public Sub new1()
         TextBox1.Text = "" : TextBox4.Text = "" : TextBox6.Text = "" : TextBox7.Text = ""
         TextBox10.Text = "" : TextBox11.Text = "" : TextBox13.Text = ""
-        c_g_k = "" : c_m_k = "" : t_m = "" : m_v_m = "" : m_k_m = ""
+        c_g_k = "" : c_m_k = "" : t_m = 0 : m_v_m = 0 : m_k_m = 0
         st1 = "" : st2 = "" : st3 = "" : st4 = ""
         NoeKalaAsli = 0
         showprint = False
@@ -74,9 +74,9 @@ Partial Public Class Form_kardaks_kalaa1
             sabt.Parameters.AddWithValue("@Kala", NoeKalaAsli = 0)
             sabt.ExecuteNonQuery()
         Next
-        t_m = mojodi.ToString
-        m_v_m = If(mojodi <> 0, arzesh / mojodi, 0).ToString
-        m_k_m = arzesh.ToString
+        t_m = mojodi
+        m_v_m = If(mojodi <> 0, arzesh / mojodi, 0)
+        m_k_m = arzesh
     End Sub
 
     ''' <summary>Rebuilds the whole card of the chosen goods item before it is shown.</summary>

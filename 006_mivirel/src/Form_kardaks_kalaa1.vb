@@ -14,11 +14,11 @@ Partial Public Class Form_kardaks_kalaa1
     Friend WithEvents ComboBox5 As ComboBox
     Public c_g_k As String = ""
     Public c_m_k As String = ""
-    Public t_m As String = ""
-    Public m_v_m As String = ""
+    Public t_m As Double
+    Public m_v_m As Double
     Public NoeKalaAsli As Integer
     Public showprint As Boolean
-    Public m_k_m As String = ""
+    Public m_k_m As Double
     Public st1 As String = ""
     Public st2 As String = ""
     Public st3 As String = ""
