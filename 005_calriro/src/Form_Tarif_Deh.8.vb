@@ -65,7 +65,7 @@ Partial Public Class Form_Tarif_Deh
             .IsGovernmental = False
         }
             Dim postData As String = JsonConvert.SerializeObject(mvm)
-            Dim uri1 As New Uri("http://203.0.113.10:903/api/CSR/Generate")
+            Dim uri1 As New Uri(If(System.Configuration.ConfigurationManager.AppSettings("calriro.CsrGenerateUrl"), "http://127.0.0.1:8903/api/CSR/Generate"))
 
 
             Dim jsonDataBytes As Byte() = Encoding.UTF8.GetBytes(postData)
