@@ -64,8 +64,10 @@ namespace DevComponents.DotNetBar
     /// A bar docked in a DockSite: shows one of its dock-container items' controls; with several,
     /// a row of buttons at the bottom picks which.
     /// </summary>
-    public class Bar : Panel
+    public class Bar : Panel, System.ComponentModel.ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         FlowLayoutPanel switcher;
         int selectedDockTab;
 
