@@ -53,17 +53,39 @@ Public Class StartTests
 
     <Fact(Skip:="Frm_main's designer casts Bar1 to ISupportInitialize; the DevComponents stand-in's Bar does not implement it (stubs/DevComponents/Docking.cs)")>
     Public Sub FensaroOpensTheReportsWindow()
+        ' What Fensaro leaves in network mode: setting.ini naming the server, NoeShabake = 1.
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.WriteAllLines(Path.Combine(dir, "setting.ini"), {"127.0.0.1", "Fensaro_Sys", "1"})
+        Environment.CurrentDirectory = dir
+        Fensaro.set_data.NoeShabake = 1
+        ' A company the consolidated reports belong to.
         SignIn()
+        Dim ins As New SqlCommand("insert into shercat (id, name, database_name) values (@id, @name, @db)", set_data.con_Sys)
+        ins.Parameters.AddWithValue("@id", 900)
+        ins.Parameters.AddWithValue("@name", "test")
+        ins.Parameters.AddWithValue("@db", "FensaroCompany")
+        ins.ExecuteNonQuery()
         Dim t As Timer = CloseDialogs()
         Dim fr As New SelbeTo.Frm_main
         SelbeTo.GogareshJameMostagel = False
+        ' The load's sheet import (1399.xls.. through ACE OLEDB) throws here: no sheets beside the
+        ' program, and Mono has no OleDb. As a person pressing Continue, the window goes on.
+        Dim loadError As Exception = Nothing
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(o, e) loadError = e.Exception
+        AddHandler Application.ThreadException, onError
         Try
             fr.Show()
             Application.DoEvents()
-            Assert.Equal(ConnectionState.Open, set_data.con.State)
+            Assert.True(fr.Visible)
+            Assert.Equal("CalriRoRAD", set_data.con.Database)
+            Assert.Equal("FensaroCompany", set_data.DatabaseName)
         Finally
             If Not fr.IsDisposed Then fr.Close()
             t.Stop()
+            RemoveHandler Application.ThreadException, onError
+            SignIn()
+            Call New SqlCommand("delete from shercat where id = 900", set_data.con_Sys).ExecuteNonQuery()
         End Try
     End Sub
 End Class
