@@ -32,29 +32,29 @@ Partial Public Class D_Frm_Av_Eydi
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TextBoxX4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
-    Friend WithEvents TextBoxX6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX6 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
     Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
     Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents TextBoxX3 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ComboBox4 As combobox_chekad.combobox_chekad
-    Friend WithEvents TextBox2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents ComboBox4 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents TextBox2 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
     Friend WithEvents DoubleInput1 As DevComponents.Editors.DoubleInput
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX5 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX5 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX7 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX

@@ -21,46 +21,46 @@ Partial Class D_Frm_Av_Vam_Fardi
     Friend WithEvents TabControlPanel3 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents TabItem3 As DevComponents.DotNetBar.TabItem
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ComboBox2 As combobox_chekad.combobox_chekad
+    Friend WithEvents ComboBox2 As combobox_fensaro.combobox_fensaro
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents c1 As combobox_chekad.combobox_chekad
+    Friend WithEvents c1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t8 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t8 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
     Friend WithEvents GroupPanel5 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents t5 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t5 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t2 As fensaro.TextboxX_fensaroAll
     Friend WithEvents ch1 As CheckBx.CheckBx
-    Friend WithEvents t4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t7 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t6 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
     Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX12 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX12 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ComboBox4 As combobox_chekad.combobox_chekad
-    Friend WithEvents TextBoxX56 As fensaro.TextboxX_chekadAll
+    Friend WithEvents ComboBox4 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents TextBoxX56 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX60 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX58 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ComboBox15 As combobox_chekad.combobox_chekad
-    Friend WithEvents TextBoxX54 As fensaro.TextboxX_chekadAll
+    Friend WithEvents ComboBox15 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents TextBoxX54 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX57 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX53 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX53 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX70 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX67 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX52 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX52 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX69 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX55 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ComboBox13 As combobox_chekad.combobox_chekad
+    Friend WithEvents ComboBox13 As combobox_fensaro.combobox_fensaro
 End Class

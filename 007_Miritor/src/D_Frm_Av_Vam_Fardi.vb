@@ -15,13 +15,13 @@ Partial Public Class D_Frm_Av_Vam_Fardi
     Friend WithEvents DataGridViewTextBoxColumn16 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents tt10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents tt10 As fensaro.TextboxX_fensaroAll
     Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents tt15 As fensaro.TextboxX_chekadAll
-    Friend WithEvents tt12 As fensaro.TextboxX_chekadAll
-    Friend WithEvents tt11 As fensaro.TextboxX_chekadAll
+    Friend WithEvents tt15 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt12 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents tt11 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
 
     ''' <summary>

@@ -21,7 +21,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
     Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LDeh As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TDeh As fensaro.TextboxX_chekadAll
+    Friend WithEvents TDeh As fensaro.TextboxX_fensaroAll
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents کپیازماههایقبلToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox

@@ -11,20 +11,20 @@ Partial Class Form_tarif_hasab_Ertebat_Vabaste1
     Friend WithEvents HelpToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents TextBoxX1 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextBoxX3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX3 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TabControl1 As DevComponents.DotNetBar.TabControl
     Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
     Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
-    Friend WithEvents TextBoxX8 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX7 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
     Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
