@@ -1,0 +1,46 @@
+Option Compare Text
+Imports System.Data.SqlClient
+' Routines of Form_Kh_Daryaft2 whose bodies were missing, written after their twins on
+' Form_Kh_Daramad1 (max_id_daryaft, chek_in_sandog) and Form_Kh_Darkhast1 (date1).
+Partial Public Class Form_Kh_Daryaft2
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Returns the highest id in daryaft2, used to reseed the identity after a delete.
+    ''' </summary>
+    Public Function max_id_daryaft() As Double
+        max_id_daryaft = 1
+        Dim dt As DataTable = objDbfunctions.FunQry("select max(id) from daryaft2 ", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 Then max_id_daryaft = Val(dt.Rows(0).Item(0).ToString)
+    End Function
+
+    ''' <summary>
+    ''' As on Form_Kh_Daramad1: a received row is never held by a cashbox operation, so it is free.
+    ''' </summary>
+    Private Function chek_in_sandog(ByVal r As Integer, ByVal ralrator As Integer) As Boolean
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' True when t2 holds a valid date inside the current fiscal year; otherwise shows why and
+    ''' returns False.
+    ''' </summary>
+    Private Function date1() As Boolean
+        If Not IsDate(shamsi_to_miliadi.tabdil(t2.Text)) Then
+            Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        Dim cmd As New SqlCommand("SELECT * FROM sal_mali where code=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@salmali", If(CStr(id_salmali), ""))
+        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        Dim dt As New DataTable
+        Call New SqlDataAdapter(cmd).Fill(dt)
+        If dt.Rows.Count > 0 AndAlso Trim(t2.Text) >= Trim(dt.Rows(0)(2).ToString()) AndAlso Trim(t2.Text) <= Trim(dt.Rows(0)(3).ToString()) Then Return True
+        Pmsgbox.ShowMessage(1, "تاریخ خارج از سال مالی است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Return False
+    End Function
+End Class
