@@ -43,4 +43,29 @@ Partial Public Class Form_Kh_Daryaft2
         Pmsgbox.ShowMessage(1, "تاریخ خارج از سال مالی است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Return False
     End Function
+
+    ''' <summary>
+    ''' As set_sabt on Form_Kh_Pardakht1: a voucher with a document number (t4) is read-only with Save
+    ''' off; an unsaved one with a positive total (t17) keeps New, print and t1 off until it is saved.
+    ''' </summary>
+    Private Sub set_sabt()
+        Dim saved As Boolean = Val(t4.Text) <> 0
+        Dim pending As Boolean = Not saved AndAlso Val(Replace(t17.Text, ",", "")) > 0
+        DataGridView1.ReadOnly = saved
+        DataGridView3.ReadOnly = saved
+        t2.Enabled = Not saved
+        ch1.Enabled = Not saved
+        t15.Enabled = Not saved
+        t1.Enabled = Not pending
+        ToolStripButton5.Enabled = Not pending
+        ToolStripButton6.Enabled = Not pending
+        ToolStripButton7.Enabled = Not pending
+        ToolStripButton8.Enabled = Not pending
+        SaveToolStripButton.Enabled = Not saved
+        ToolStripButton3.Enabled = saved
+        ToolStripButton1.Enabled = Not saved
+        NewToolStripButton.Enabled = Not pending
+        PrintToolStripButton.Enabled = saved
+        ToolStripButton4.Enabled = saved
+    End Sub
 End Class
