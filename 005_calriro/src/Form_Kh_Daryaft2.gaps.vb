@@ -68,4 +68,33 @@ Partial Public Class Form_Kh_Daryaft2
         PrintToolStripButton.Enabled = saved
         ToolStripButton4.Enabled = saved
     End Sub
+
+    ''' <summary>
+    ''' Saves the receipt, as sabt on Form_Kh_Odat: refused while Save is off or once the year's
+    ''' books are closed (a noe 1 or 2 voucher); then sabt_ereor checks the entry, sabt1 writes the
+    ''' header, and the voucher dialog (Form_sabt_sanad_d) posts it.
+    ''' </summary>
+    Private Sub sabt()
+        If SaveToolStripButton.Enabled = False Then Exit Sub
+        Dim cmd As New SqlCommand("select top(1) noe from sanad where (noe='1' or noe='2') and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@salmali", If(CStr(id_salmali), ""))
+        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        Dim dt As New DataTable
+        Call New SqlDataAdapter(cmd).Fill(dt)
+        If dt.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If sabt_ereor() = False Then Exit Sub
+        sabt1()
+        Form_sabt_sanad_d.ShowDialog()
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        sabt()
+    End Sub
 End Class
