@@ -81,6 +81,7 @@ Partial Public Class set_data
     Public Shared code_shahr As String = ""
     Public Shared code_s As String
     Public Shared date_s As String
+    Public Shared date_p As String
     Public Shared DateSanad As String = ""
     Public Shared SabtagmieyeAmval As Boolean = False
     Public Shared Qury As String
