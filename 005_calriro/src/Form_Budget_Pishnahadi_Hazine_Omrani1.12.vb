@@ -116,7 +116,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         xlsheet.cells(2, 6) = "مصوب " & sal_mali_last.ToString
 
         For i = 3 To dt1.Rows.Count + 2
-            For k = 0 To dt1.Columns.Count - 1
+            For k As Integer = 0 To dt1.Columns.Count - 1
                 ' Code and title are written as text. The other columns go through Val so Excel
                 ' stores them as numbers.
                 If k < 2 Then
@@ -210,7 +210,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         xlsheet.cells(2, 4) = "اصلاحیه پیشنهادی " & (sal_mali_last).ToString
 
         For i = 3 To dt1.Rows.Count + 2
-            For k = 0 To dt1.Columns.Count - 1
+            For k As Integer = 0 To dt1.Columns.Count - 1
                 If k < 2 Then
                     xlsheet.cells(i, k + 1) = dt1.Rows(i - 3).Item(k)
                 Else
