@@ -61,7 +61,7 @@ Partial Public Class Form_sanad_ha1Del
                                 "' and  code_t='" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & _
                                 "' and code_t2='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "' ) "
                             Form_entakhab_hasab_vabasteMarkazHazine2.ShowDialog()
-                            setsum()
+                            sum_sanad()
                             ' Leaving here skips rounding, the account checks, saving and the log
                             ' entry for this edit.
                             Exit Sub
