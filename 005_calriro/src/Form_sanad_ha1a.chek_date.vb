@@ -26,6 +26,11 @@ Friend Module SanadDateCheck
         End Using
     End Function
 
+    ''' <summary>Next free sheet/voucher number (max(code_s)+1) of a header table in the open fiscal year.</summary>
+    Function MaxCode(ByVal table As String) As Integer
+        Return CInt(Val(Scalar("select max(code_s) from " & table & " where salmali=@salmali and", 0))) + 1
+    End Function
+
     Private Sub Fail(ByVal text As String, ByVal box As TextBox)
         Pmsgbox.ShowMessage(1, text, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         If box IsNot Nothing Then box.SelectAll()
