@@ -2143,8 +2143,8 @@ GO
 
 CREATE TABLE [dbo].[p_avEydi_mohasebat] (
     [name_Eydi] nvarchar(200) NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
     [code_khososiat] nvarchar(50) NULL,
     [code_estekhdam] nvarchar(50) NULL,
     [code_a] char(10) NULL,
@@ -2159,10 +2159,10 @@ CREATE TABLE [dbo].[p_avkosorat_mohasebat] (
     [name_kosorat] nvarchar(200) NULL,
     [code_estekhdam] int NULL,
     [code_khososiat] int NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
-    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
+    [tarjome_ebarat_sharti] nvarchar(max) NULL,
     [Sabt] bit NULL,
     [mab_hadagal_bime] numeric(18, 0) NULL,
     [mab_hadaksar_bime] numeric(18, 0) NULL,
@@ -2178,10 +2178,10 @@ CREATE TABLE [dbo].[p_avmazaya_mohasebat] (
     [name_mazaya] nvarchar(150) NULL,
     [code_estekhdam] int NULL,
     [code_khososiat] int NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
-    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
+    [tarjome_ebarat_sharti] nvarchar(max) NULL,
     [Sabt] bit NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
@@ -2193,8 +2193,8 @@ GO
 
 CREATE TABLE [dbo].[p_avSanavat_mohasebat] (
     [name_Sanavat] nvarchar(200) NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
     [code_estekhdam] nvarchar(50) NULL,
     [code_khososiat] nvarchar(50) NULL,
     [code_a] char(10) NULL,
@@ -2209,10 +2209,10 @@ CREATE TABLE [dbo].[p_avtaahodat_mohasebat] (
     [name_taahodat] nvarchar(150) NULL,
     [code_estekhdam] int NULL,
     [code_khososiat] int NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [tarjome_ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
-    [tarjome_ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [tarjome_ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
+    [tarjome_ebarat_sharti] nvarchar(max) NULL,
     [Sabt] bit NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
@@ -2224,8 +2224,8 @@ GO
 
 CREATE TABLE [dbo].[p_avvam_mohasebat] (
     [name_vam] nvarchar(150) NULL,
-    [ebarat_mohasabati] nvarchar(50) NULL,
-    [ebarat_sharti] nvarchar(50) NULL,
+    [ebarat_mohasabati] nvarchar(max) NULL,
+    [ebarat_sharti] nvarchar(max) NULL,
     [code_estekhdam] nvarchar(50) NULL,
     [code_khososiat] nvarchar(50) NULL,
     [code_a] char(10) NULL,
@@ -3421,7 +3421,7 @@ CREATE TABLE [dbo].[p_sazeman] (
     [code_shobe] nvarchar(50) NULL,
     [Sabt] bit NULL,
     [geyre_faal] bit NULL,
-    [noe] smallint NULL,
+    [noe] nvarchar(50) NULL,
     [flag] bit NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
@@ -4435,7 +4435,17 @@ CREATE TABLE [dbo].[soratVazyat2] (
 )
 GO
 
+-- Bravara's audit trail (ClsFunction.Amalkard's insert; calriro deletes a village's rows by code_dy).
 CREATE TABLE [dbo].[Table_Amalkard] (
+    [Id] int IDENTITY(1,1) NOT NULL,
+    [IdKarbar] nvarchar(50) NULL,
+    [Tarikh] nvarchar(10) NULL,
+    [Saat] nvarchar(20) NULL,
+    [Amal] nvarchar(100) NULL,
+    [NameSystem] nvarchar(100) NULL,
+    [NameForm] nvarchar(200) NULL,
+    [Sharh] nvarchar(max) NULL,
+    [Sharh2] nvarchar(max) NULL,
     [code_dy] nvarchar(50) NULL
 )
 GO
@@ -5202,11 +5212,43 @@ CREATE TABLE [dbo].[d_kartable_namevarde] (
 )
 GO
 
-CREATE TABLE [dbo].[d_shakhs_daronsazmani_show] (
-    [name_k] nvarchar(100) NULL,
-    [onvan] nvarchar(50) NULL,
-    [code_sh] char(10) NULL
+-- The secretariat's people inside and outside the organisation (Fensaro's
+-- Frm_jadavele_paye_sazman: the columns its lists and saves name).
+CREATE TABLE [dbo].[d_shakhs_daronsazmani] (
+    [code_sh] char(10) NOT NULL,
+    [name] nvarchar(100) NULL,
+    [famili] nvarchar(100) NULL,
+    [email] nvarchar(100) NULL,
+    [tel] nvarchar(50) NULL,
+    [onvan] nvarchar(100) NULL,
+    [code_vahed] nvarchar(50) NULL,
+    [g_fal] bit NOT NULL DEFAULT ((0))
 )
+GO
+
+CREATE TABLE [dbo].[d_shakhs_boronsazmani] (
+    [code_sh] char(10) NOT NULL,
+    [noe] nvarchar(50) NULL,
+    [moasese] nvarchar(200) NULL,
+    [name] nvarchar(100) NULL,
+    [onvan] nvarchar(100) NULL,
+    [ertebat] nvarchar(100) NULL,
+    [groh] nvarchar(100) NULL,
+    [tel1] nvarchar(50) NULL,
+    [tel2] nvarchar(50) NULL,
+    [fax1] nvarchar(50) NULL,
+    [fax2] nvarchar(50) NULL,
+    [email] nvarchar(100) NULL,
+    [address] nvarchar(500) NULL,
+    [g_fal] bit NOT NULL DEFAULT ((0))
+)
+GO
+
+-- The people inside the organisation with their full name (the letter views' name_k) and post.
+CREATE VIEW [dbo].[d_shakhs_daronsazmani_show] AS
+SELECT code_sh, name, famili, LTRIM(RTRIM(ISNULL(name, N'') + N' ' + ISNULL(famili, N''))) AS name_k,
+       onvan, code_vahed, email, tel, g_fal
+FROM dbo.d_shakhs_daronsazmani
 GO
 
 CREATE TABLE [dbo].[d_shakhse_daron_boron_sazmani] (

@@ -262,7 +262,11 @@ public sealed partial class Engine
                         QualifiedJoinType.LeftOuter => "LEFT JOIN", QualifiedJoinType.RightOuter => "RIGHT JOIN",
                         QualifiedJoinType.FullOuter => "FULL JOIN", _ => "JOIN"
                     };
-                    return $"{l} {kind} {r} ON {TBool(qj.SearchCondition, scope)}";
+                    var on = TBool(qj.SearchCondition, scope);
+                    // A RIGHT JOIN B as B LEFT JOIN A: SQLite builds no automatic index for the right side of
+                    // a RIGHT JOIN, so each row of B would scan the whole of A (the accounting views join so)
+                    if (kind == "RIGHT JOIN") return $"{r} LEFT JOIN {(qj.FirstTableReference is JoinTableReference ? "(" + l + ")" : l)} ON {on}";
+                    return $"{l} {kind} {r} ON {on}";
                 }
             case UnqualifiedJoin uj:
                 {
@@ -394,6 +398,13 @@ public sealed partial class Engine
         if (IsNumOrBit(tb) && ta.IsString) return (ToNum(ea, a, tb), b);
         if (ta.IsDate && tb.IsString) return (a, ToDate(eb, b));
         if (tb.IsDate && ta.IsString) return (ToDate(ea, a), b);
+        // decimals are kept as binary floating point: compare them at their decimal scale
+        int sc = Math.Max(ta.IsDecimal ? ta.Scale : 0, tb.IsDecimal ? tb.Scale : 0);
+        if (sc > 0 && !ta.IsApprox && !tb.IsApprox)
+        {
+            if (!(Unparen(ea) is Literal)) a = $"round({a}, {sc})";
+            if (!(Unparen(eb) is Literal)) b = $"round({b}, {sc})";
+        }
         return (a, b);
     }
 
