@@ -16,7 +16,7 @@ Public Class SignInTests
 
     ' Waits on two pieces outside 001: DevComponents' Bar is cast to ISupportInitialize by
     ' Frm_main's designer (stubs/DevComponents/Docking.cs), and Frm_main's Load needs calriro built.
-    <Fact(Skip:="the main window needs the DevComponents Bar as ISupportInitialize and calriro in pass 2")>
+    <Fact(Skip:="the main window needs calriro.exe, which is not fully built yet")>
     Public Sub SeededUserSignsInAndTheMainWindowOpens()
         SignedIn.Connect()
         Dim vorod As Form = DefaultForm("Frm_vorod")

@@ -81,7 +81,7 @@ Public Class PayrollTests
 
     ' Fensaro's step before opening the window hands the sign-in to calriro, and the window's
     ' designer code initialises its DevComponents Bar through ISupportInitialize.
-    <Fact(Skip:="needs calriro.exe fully built in bin/ and stubs/DevComponents' Bar to implement ISupportInitialize")>
+    <Fact(Skip:="needs calriro.exe fully built in bin/")>
     Public Sub PayrollMainWindowOpensForTheSignedInCompany()
         Fensaro.set_data.con = New SqlConnection(Company)
         Fensaro.set_data.con_Sys = New SqlConnection(Sys)

@@ -51,7 +51,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    <Fact(Skip:="Frm_main's designer casts Bar1 to ISupportInitialize; the DevComponents stand-in's Bar does not implement it (stubs/DevComponents/Docking.cs)")>
+    <Fact>
     Public Sub FensaroOpensTheReportsWindow()
         ' What Fensaro leaves in network mode: setting.ini naming the server, NoeShabake = 1.
         Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
