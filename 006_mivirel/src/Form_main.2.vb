@@ -486,7 +486,7 @@ Partial Public Class Form_main
             "SELECT arm FROM vorod where code=@code and " & _
             "ramze=@ramze"
             adpt.SelectCommand.Parameters.AddWithValue("@code", Trim(Form_voroda.TextBox3.Text))
-            adpt.SelectCommand.Parameters.AddWithValue("@ramze", Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
+            adpt.SelectCommand.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
 
             adpt.SelectCommand.CommandType = CommandType.Text
             adpt.Fill(ds1, "picture")

@@ -146,7 +146,7 @@ Partial Public Class Form_main
             com.Parameters.AddWithValue("@code", Trim(Form_voroda.TextBox3.Text))
             ' ramze is matched against the Translate result of the typed password, not the raw
             ' text.
-            com.Parameters.AddWithValue("@ramze", Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
+            com.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
             com.CommandType = CommandType.Text
             Dim ms As New MemoryStream()
             Try

@@ -448,7 +448,7 @@ Public Class Form_voroda
             da.SelectCommand.Connection = con
             da.SelectCommand.CommandText = "SELECT * FROM vorod where code=@code and ramze=@ramze"
             da.SelectCommand.Parameters.AddWithValue("@code", TextBox3.Text)
-            da.SelectCommand.Parameters.AddWithValue("@ramze", Form_tarif_karbar_a.Translate(Trim(TextBox2.Text)))
+            da.SelectCommand.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(TextBox2.Text)))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "vorod")
             Dim dv1 As New DataView(ds.Tables("vorod"))
