@@ -288,17 +288,17 @@ Partial Public Class Form_pardakhta
                 ' digits, padded with "000", goes to Adad, and the last three digits go to Three.
                 ' For "1250300" that is Adad(1250000) & " و " & Three(300). When the last three
                 ' digits give no words (as in "1250000"), the " و " joiner is left out.
-                If Trim(Three(CInt(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 2, 3)))) = "" Then
-                    adad_str = Adad(CDbl(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), 1, Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 3) & "000")) & " ریال"
+                If Trim(Form_entegal_anbar_m.Three(CInt(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 2, 3)))) = "" Then
+                    adad_str = Form_entegal_anbar_m.Adad(CDbl(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), 1, Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 3) & "000")) & " ریال"
 
                 Else
-                    adad_str = Adad(CDbl(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), 1, Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 3) & "000")) & " و " & Three(CInt(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 2, 3))) & " ریال"
+                    adad_str = Form_entegal_anbar_m.Adad(CDbl(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), 1, Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 3) & "000")) & " و " & Form_entegal_anbar_m.Three(CInt(Mid(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString), Len(Trim(DataGridView2.CurrentRow.Cells(3).Value.ToString)) - 2, 3))) & " ریال"
                 End If
 
             Else
                 ' Amounts of three digits or fewer need no thousands part, so Three alone spells
                 ' them.
-                adad_str = Three(CInt(Trim(Val(DataGridView2.CurrentRow.Cells(3).Value.ToString)))) & " ریال"
+                adad_str = Form_entegal_anbar_m.Three(CInt(Trim(Val(DataGridView2.CurrentRow.Cells(3).Value.ToString)))) & " ریال"
             End If
 
             ' Cell 5 is read as a yyyy?mm?dd layout, taking characters 1-4, 6-7 and 9-10, and is
