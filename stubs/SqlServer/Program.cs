@@ -151,13 +151,18 @@ public static class Program
         finally { srv.Unregister(name); }
     }
 
+    /// <summary>A script's text, with each SQLCMD line ":r OTHER.sql" replaced by that script (beside it).</summary>
+    static string ReadScript(string file) =>
+        Regex.Replace(File.ReadAllText(file), @"^:r\s+(\S+)\s*$",
+            m => File.ReadAllText(Path.Combine(Path.GetDirectoryName(file), m.Groups[1].Value)), RegexOptions.Multiline);
+
     /// <summary>Runs a script's batches (or the given ones of it) in database NAME; returns those that failed.</summary>
     static List<string> RunScript(Engine eng, string name, string file, List<string> only = null)
     {
         {
             eng.Open(eng.Srv.CanonicalName(name) ?? eng.Db);
             int ok = 0; var failed = new List<string>();
-            foreach (var batch in only ?? Go.Split(File.ReadAllText(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)).ToList())
+            foreach (var batch in only ?? Go.Split(ReadScript(file)).Where(b => !string.IsNullOrWhiteSpace(b) && !Go.IsMatch(b)).ToList())
             {
                 try { eng.RunBatch(batch); ok++; }
                 catch (SqlError e) { failed.Add(batch); Console.Error.WriteLine($"{Path.GetFileName(file)}: error {e.Number}: {e.Message}\n  in: {batch.Trim().Split('\n')[0]}"); }
