@@ -72,17 +72,23 @@ Partial Public Class Form_Entekhabe_Hesab_koli
 
         Dim sql As String = "select " & cols & " from (" & src & ") as a where " & org & filters & " order by " & order
         Dim table As New DataTable
-        Using cmd As New SqlCommand(sql, ClsFunction.setcon)
-            cmd.Parameters.AddWithValue("@p0", Val(id_salmali))
-            cmd.Parameters.AddWithValue("@p1", Trim(code_a & ""))
-            cmd.Parameters.AddWithValue("@p2", Trim(code_sh & ""))
-            cmd.Parameters.AddWithValue("@p3", Trim(code_b & ""))
-            cmd.Parameters.AddWithValue("@p4", Trim(code_da & ""))
-            cmd.Parameters.AddWithValue("@p5", Trim(code_dy & ""))
-            Using da As New SqlDataAdapter(cmd)
-                da.Fill(table)
+        ' As ClsFunction.FunQry does for a table, a query that fails (a filter naming a column the
+        ' list lacks) gives an empty list.
+        Try
+            Using cmd As New SqlCommand(sql, ClsFunction.setcon)
+                cmd.Parameters.AddWithValue("@p0", Val(id_salmali))
+                cmd.Parameters.AddWithValue("@p1", Trim(code_a & ""))
+                cmd.Parameters.AddWithValue("@p2", Trim(code_sh & ""))
+                cmd.Parameters.AddWithValue("@p3", Trim(code_b & ""))
+                cmd.Parameters.AddWithValue("@p4", Trim(code_da & ""))
+                cmd.Parameters.AddWithValue("@p5", Trim(code_dy & ""))
+                Using da As New SqlDataAdapter(cmd)
+                    da.Fill(table)
+                End Using
             End Using
-        End Using
+        Catch ex As Exception
+            objDbfunctions.strerr = ex.ToString
+        End Try
         Return table
     End Function
 
