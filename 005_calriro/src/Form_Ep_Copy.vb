@@ -232,4 +232,192 @@ Partial Public Class Form_Ep_Copy
 
 #End Region
 
+#Region "copy rows"
+
+    Private Function QryTable(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Dim cmdq As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+        For n As Integer = 0 To values.Length - 2 Step 2
+            cmdq.Parameters.AddWithValue(CStr(values(n)), values(n + 1))
+        Next
+        Dim tb As New DataTable
+        Using da As New SqlClient.SqlDataAdapter(cmdq)
+            da.Fill(tb)
+        End Using
+        Return tb
+    End Function
+
+    ''' <summary>Chart levels 1..4 (ledger, sub-ledger, detail 1, detail 2) and 5, a sub-group of a dependent group.</summary>
+    Private ReadOnly LevelTable() As String = {"", "kol_hasab", "moein_hasab", "tafsili_hasab", "tafsili_hasab2", "zirgroh_vabaste"}
+    Private ReadOnly LevelCode() As String = {"code_g", "code_k", "code_m", "code_t", "code_t2", "code_m"}
+    Private ReadOnly LevelName() As String = {"", "name_k", "name_m", "name_t", "name_t2", "name_m"}
+
+    Private Const OrgWhere As String = " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+
+    Private Function OrgValues(ByVal ParamArray more() As Object) As Object()
+        Dim l As New List(Of Object)(New Object() {"@salmali", set_data.id_salmali, "@code_a", set_data.code_a, "@code_sh", set_data.code_sh, "@code_b", set_data.code_b, "@code_da", set_data.code_da, "@code_dy", set_data.code_dy})
+        l.AddRange(more)
+        Return l.ToArray()
+    End Function
+
+    ''' <summary>WHERE text and values matching the parent key (g, k, m, t) of a row at level; level 5 matches the group v1_2.</summary>
+    Private Function ParentWhere(ByVal level As Integer, ByVal parent() As Integer, ByVal values As List(Of Object)) As String
+        If level = 5 Then
+            values.AddRange(New Object() {"@p0", v1_2})
+            Return " code_groh=@p0 "
+        End If
+        Dim w As String = ""
+        For n As Integer = 0 To level - 1
+            w &= LevelCode(n) & "=@p" & n & " and "
+            values.AddRange(New Object() {"@p" & n, parent(n)})
+        Next
+        Return w.Substring(0, w.Length - 4)
+    End Function
+
+    ''' <summary>
+    ''' Writes account name under parent at level. An account of that code already there is renamed
+    ''' when r4 (merge with existing accounts) is checked; otherwise the new account takes the next
+    ''' free code. Returns the code written.
+    ''' </summary>
+    Private Function WriteRow(ByVal level As Integer, ByVal parent() As Integer, ByVal code As Integer, ByVal name As String, ByVal update As Boolean) As Integer
+        Dim v As New List(Of Object)(OrgValues())
+        Dim w As String = ParentWhere(level, parent, v) & " and " & OrgWhere
+        Dim t As String = LevelTable(level)
+        v.AddRange(New Object() {"@code", code, "@name", name})
+        Dim exists As Boolean = QryTable("select " & LevelCode(level) & " from " & t & " where " & LevelCode(level) & "=@code and " & w, v.ToArray).Rows.Count > 0
+        If exists And (update Or r4.Checked) Then
+            QryTable("update " & t & " set " & LevelName(level) & "=@name where " & LevelCode(level) & "=@code and " & w, v.ToArray)
+            Return code
+        End If
+        If update Then Return code
+        If exists Or code <= 0 Then
+            code = CInt(Val(QryTable("select max(" & LevelCode(level) & ") from " & t & " where " & w, v.ToArray).Rows(0)(0).ToString)) + 1
+            v(v.Count - 3) = code
+        End If
+        If level = 5 Then
+            QryTable("insert into zirgroh_vabaste(salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy,code_groh,DateSabt) values(@salmali,@code,@name,'',0,@code_a,@code_sh,@code_b,@code_da,@code_dy,@p0,@date)", _
+                     v.Concat(New Object() {"@date", set_data.date_roze}).ToArray)
+            Return code
+        End If
+        Dim key(4) As Integer
+        For n As Integer = 0 To level - 1
+            key(n) = parent(n)
+        Next
+        key(level) = code
+        Dim cols As String = "", vals As String = ""
+        For n As Integer = 0 To level - 1
+            cols &= LevelCode(n) & "," : vals &= "@p" & n & ","
+        Next
+        v.AddRange(New Object() {"@code_h", Form_tarif_hasab.code_hasab(key(0), key(1), key(2), key(3), key(4)), "@date", set_data.date_roze})
+        QryTable("insert into " & t & "(salmali," & cols & LevelCode(level) & "," & LevelName(level) & ",code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,DateSabt) values(@salmali," & vals & "@code,@name,@code_h,'',@code_a,@code_sh,@code_b,@code_da,@code_dy,@date)", v.ToArray)
+        Return code
+    End Function
+
+    ''' <summary>The parent key of the target rows, from the target codes each case set (g2, code_insert_k/m/t1).</summary>
+    Private Function TargetParent() As Integer()
+        Return New Integer() {g2, code_insert_k, code_insert_m, code_insert_t1}
+    End Function
+
+    ''' <summary>Code of the i-th source row: E copies a detail-2 account (dtab1), F the sub-groups of a group (dtab2), G one sub-group (dtab1).</summary>
+    Private Function SourceCode(ByVal i As Integer) As Integer
+        Select Case Mid(number_halat, 1, 1)
+            Case "E" : Return CInt(Val(dtab1.Rows(i)("code_t2").ToString))
+            Case "F" : Return CInt(Val(dtab2.Rows(i)("code_m").ToString))
+            Case Else : Return CInt(Val(dtab1.Rows(i)("code_m").ToString))
+        End Select
+    End Function
+
+    Private Sub insert_kol(ByVal i As Integer, ByVal name As String)
+        WriteRow(1, TargetParent(), SourceCode(i), name, False)
+    End Sub
+    Private Sub update_kol(ByVal i As Integer, ByVal name As String)
+        WriteRow(1, TargetParent(), code_insert_k, name, True)
+    End Sub
+    Private Sub insert_moein(ByVal i As Integer, ByVal name As String)
+        WriteRow(2, TargetParent(), SourceCode(i), name, False)
+    End Sub
+    Private Sub update_moein(ByVal i As Integer, ByVal name As String)
+        WriteRow(2, TargetParent(), code_insert_m, name, True)
+    End Sub
+    Private Sub insert_t1(ByVal i As Integer, ByVal name As String)
+        WriteRow(3, TargetParent(), SourceCode(i), name, False)
+    End Sub
+    Private Sub update_t1(ByVal i As Integer, ByVal name As String)
+        WriteRow(3, TargetParent(), code_insert_t1, name, True)
+    End Sub
+    Private Sub insert_t2(ByVal i As Integer, ByVal name As String)
+        WriteRow(4, TargetParent(), SourceCode(i), name, False)
+    End Sub
+    Private Sub update_t2(ByVal i As Integer, ByVal name As String)
+        WriteRow(4, TargetParent(), code_insert_t2, name, True)
+    End Sub
+    Private Sub insert_v2(ByVal i As Integer, ByVal name As String)
+        WriteRow(5, TargetParent(), SourceCode(i), name, False)
+    End Sub
+    Private Sub update_v2(ByVal i As Integer, ByVal name As String)
+        WriteRow(5, TargetParent(), If(code_insert_v2 > 0, code_insert_v2, code_insert_t2), name, True)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the chart account srcKey (level = its length - 1) to level under parent, and with
+    ''' its sub-accounts while the target has levels left below it.
+    ''' </summary>
+    Private Sub CopyTree(ByVal srcKey() As Integer, ByVal name As String, ByVal level As Integer, ByVal parent() As Integer, ByVal withChildren As Boolean)
+        Dim code As Integer = WriteRow(level, parent, srcKey(srcKey.Length - 1), name, False)
+        Dim srcLevel As Integer = srcKey.Length - 1
+        If Not withChildren Or level >= 4 Or srcLevel >= 4 Then Exit Sub
+        Dim v As New List(Of Object)(OrgValues())
+        Dim kids As DataTable = QryTable("select " & LevelCode(srcLevel + 1) & " as code, " & LevelName(srcLevel + 1) & " as name from " & LevelTable(srcLevel + 1) & " where " & ParentWhere(srcLevel + 1, srcKey, v) & " and " & OrgWhere, v.ToArray)
+        Dim np(level) As Integer
+        Array.Copy(parent, np, level)
+        np(level) = code
+        For Each r As DataRow In kids.Rows
+            Dim ck As New List(Of Integer)(srcKey)
+            ck.Add(CInt(Val(r("code").ToString)))
+            CopyTree(ck.ToArray, r("name").ToString.Trim, level + 1, np, True)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Copy of a chart account (A group g1, B ledger k1, C sub-ledger m1, D detail t1_1): the
+    ''' state's number gives the target level (2/3 ledger, 4/5 sub-ledger, 6/7 detail 1, 8/9
+    ''' detail 2, 12/13 sub-group of group t13). Odd states (r5, "account and its sub-accounts")
+    ''' copy the account itself with its sub-accounts, even states copy its sub-accounts.
+    ''' </summary>
+    Private Sub CopyChart(ByVal kind As String, ByVal srcKey() As Integer)
+        If Mid(number_halat, 1, 2) <> kind & "_" Then Exit Sub
+        Dim n As Integer = CInt(Val(Mid(number_halat, 3)))
+        Dim level As Integer = If(n >= 12, 5, (n - 2) \ 2 + 1)
+        Dim parent() As Integer = {g2, k2, m2, t1_2}
+        code_insert_k = k2 : code_insert_m = m2 : code_insert_t1 = t1_2
+        Dim srcLevel As Integer = srcKey.Length - 1
+        Dim v As New List(Of Object)(OrgValues())
+        If n Mod 2 = 1 Then
+            Dim self As DataTable = QryTable("select " & LevelName(srcLevel) & " from " & LevelTable(srcLevel) & " where " & ParentWhere(srcLevel, srcKey, v) & " and " & LevelCode(srcLevel) & "=@me and " & OrgWhere, v.Concat(New Object() {"@me", srcKey(srcLevel)}).ToArray)
+            If self.Rows.Count < 1 Then Exit Sub
+            CopyTree(srcKey, self.Rows(0)(0).ToString.Trim, level, parent, level < 5)
+        Else
+            Dim kids As DataTable = QryTable("select " & LevelCode(srcLevel + 1) & " as code, " & LevelName(srcLevel + 1) & " as name from " & LevelTable(srcLevel + 1) & " where " & ParentWhere(srcLevel + 1, srcKey, v) & " and " & OrgWhere, v.ToArray)
+            For Each r As DataRow In kids.Rows
+                Dim ck As New List(Of Integer)(srcKey)
+                ck.Add(CInt(Val(r("code").ToString)))
+                CopyTree(ck.ToArray, r("name").ToString.Trim, level, parent, False)
+            Next
+        End If
+    End Sub
+
+    Private Sub A_copy()
+        CopyChart("A", New Integer() {g1})
+    End Sub
+    Private Sub B_copy()
+        CopyChart("B", New Integer() {g1, k1})
+    End Sub
+    Private Sub C_copy()
+        CopyChart("C", New Integer() {g1, k1, m1})
+    End Sub
+    Private Sub D_copy()
+        CopyChart("D", New Integer() {g1, k1, m1, t1_1})
+    End Sub
+
+#End Region
+
 End Class

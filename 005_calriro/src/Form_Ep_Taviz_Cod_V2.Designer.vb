@@ -266,10 +266,10 @@ Partial Class Form_Ep_Taviz_Cod_V2
         Me.TextboxX_chekadAll44.Location = New System.Drawing.Point(40, 39)
         Me.TextboxX_chekadAll44.MaxLength = 150
         Me.TextboxX_chekadAll44.Name = "TextboxX_chekadAll44"
-        Me.TextboxX_chekadAll44.NoeEjbariAll = Global.chekad.NoeEjbariAll.Azad
+        Me.TextboxX_chekadAll44.NoeEjbariAll = Global.fensaro.NoeEjbariAll.Azad
         Me.TextboxX_chekadAll44.Size = New System.Drawing.Size(276, 20)
         Me.TextboxX_chekadAll44.TabIndex = 5
-        Me.TextboxX_chekadAll44.TypeAll = Global.chekad.TypeAll.Normal
+        Me.TextboxX_chekadAll44.TypeAll = Global.fensaro.TypeAll.Normal_Persian
         '
         'TextboxX_chekadAll45
         '
@@ -281,11 +281,11 @@ Partial Class Form_Ep_Taviz_Cod_V2
         Me.TextboxX_chekadAll45.Location = New System.Drawing.Point(249, 13)
         Me.TextboxX_chekadAll45.MaxLength = 6
         Me.TextboxX_chekadAll45.Name = "TextboxX_chekadAll45"
-        Me.TextboxX_chekadAll45.NoeEjbariAll = Global.chekad.NoeEjbariAll.Azad
+        Me.TextboxX_chekadAll45.NoeEjbariAll = Global.fensaro.NoeEjbariAll.Azad
         Me.TextboxX_chekadAll45.ShortcutsEnabled = False
         Me.TextboxX_chekadAll45.Size = New System.Drawing.Size(67, 20)
         Me.TextboxX_chekadAll45.TabIndex = 4
-        Me.TextboxX_chekadAll45.TypeAll = Global.chekad.TypeAll.Number
+        Me.TextboxX_chekadAll45.TypeAll = Global.fensaro.TypeAll.Numeric
         '
         'LabelX43
         '
@@ -315,10 +315,10 @@ Partial Class Form_Ep_Taviz_Cod_V2
         Me.TextboxX_chekadAll46.Location = New System.Drawing.Point(162, 467)
         Me.TextboxX_chekadAll46.MaxLength = 150
         Me.TextboxX_chekadAll46.Name = "TextboxX_chekadAll46"
-        Me.TextboxX_chekadAll46.NoeEjbariAll = Global.chekad.NoeEjbariAll.Azad
+        Me.TextboxX_chekadAll46.NoeEjbariAll = Global.fensaro.NoeEjbariAll.Azad
         Me.TextboxX_chekadAll46.Size = New System.Drawing.Size(206, 20)
         Me.TextboxX_chekadAll46.TabIndex = 2
-        Me.TextboxX_chekadAll46.TypeAll = Global.chekad.TypeAll.Normal
+        Me.TextboxX_chekadAll46.TypeAll = Global.fensaro.TypeAll.Normal_Persian
         Me.TextboxX_chekadAll46.WatermarkBehavior = DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty
         Me.TextboxX_chekadAll46.WatermarkText = "نام گروه"
         '
