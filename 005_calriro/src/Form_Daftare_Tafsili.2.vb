@@ -153,4 +153,30 @@ Partial Public Class Form_Daftare_Tafsili
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
     End Sub
+    ''' <summary>
+    ''' Prints the detail ledger of the picked account, after the same access check as nomayash:
+    ''' through Form_Show_Dafater for the first kind in ComboBox3, else Form_Show_Dafater_t.
+    ''' </summary>
+    Private Sub print()
+        If Trim(TextBox6.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim first As Boolean = (ComboBox3.Items.Count > 0 AndAlso Trim(ComboBox3.Text) = Trim(ComboBox3.Items(0).ToString))
+        Dim tb_f As DataTable = objDbfunctions.FunQry("select code_k from DatstrasiHesab where  " & _
+           "IdKarbar='" & set_data.code & "' and  (('" & g & "'=code_g and '" & k & "'=code_k  and code_m=0 ) or " & _
+           "('" & g & "'=code_g and '" & k & "'=code_k and '" & m & "'=code_m and code_t=0 ) or " & _
+           "('" & g & "'=code_g and '" & k & "'=code_k and '" & m & "'=code_m  and '" & t & "'=code_t and code_t>0 and code_t2=0 )" & _
+           If(first, "", " or ('" & g & "'=code_g and '" & k & "'=code_k and '" & m & "'=code_m  and '" & t & "'=code_t and '" & t2 & "'=code_t2 and code_t2>0 )") & ")", ClsFunction.DataType.DataTable)
+        If tb_f.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "امکان مشاهده حساب فوق تعریف نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If first Then
+            Form_Show_Dafater.print(False, False, "")
+        Else
+            Form_Show_Dafater_t.print(False, False, "")
+        End If
+    End Sub
+
 End Class

@@ -375,4 +375,27 @@ Partial Public Class Form_Tarif_Deh
     End Sub
 
 
+    ''' <summary>
+    ''' Lists the villages (show_dehyari) under the code filter s1 or the name filter s2, in the
+    ''' grid's column order: village code and name, the names of district, county part, county and
+    ''' province, their codes, grade, the chosen flag and the tax-system fields.
+    ''' </summary>
+    Private Sub db_show()
+        Dim dtab As DataTable = objDbfunctions.FunQry("select code_dy, name_dy, name_da, name_b, name_sh, name_a, code_a, code_sh, code_b, code_da, Daraje, sabt, NameLatin, ShenaseMaliyati, KilidKhososi, sh_egtasadi, KilidOmomi from show_dehyari where 1=1 " & s1 & s2 & " order by code_a, code_sh, code_b, code_da, code_dy", ClsFunction.DataType.DataTable)
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dtab
+        Dim names() As String = {"code_dy", "name_dy", "name_da", "name_b", "name_sh", "name_a", "code_a", "code_sh", "code_b", "code_da", "Daraje", "sabt", "", "NameLatin", "ShenaseMaliyati", "KilidKhososi", "sh_egtasadi", "KilidOmomi"}
+        For n As Integer = 0 To Math.Min(names.Length, DataGridView1.Columns.Count) - 1
+            If names(n) <> "" Then DataGridView1.Columns(n).DataPropertyName = names(n)
+        Next
+        Dim DgvCellStyle As New DataGridViewCellStyle()
+        DgvCellStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = DgvCellStyle
+        Try
+            DataGridView1.CurrentCell = Nothing
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class

@@ -222,7 +222,7 @@ Partial Public Class Form_Tarife_Gharardad
 
             ' Nothing is written unless the user answers Yes. db_show1 below still runs when the
             ' answer is No.
-            If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+            If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                 ' This is set once the user confirms, whether or not the write below succeeds.
                 sabt_mode = True
                 Dim dt4 As DataTable

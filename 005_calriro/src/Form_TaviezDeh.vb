@@ -33,4 +33,28 @@ Partial Public Class Form_TaviezDeh
     End Sub
 
 
+    ''' <summary>Lists the villages held in the restored backup database FENSAROAllBak, each unticked.</summary>
+    Private Sub db_show()
+        Dim dtab As DataTable = objDbfunctions.FunQry("select code_dy, name_dy, cast(0 as bit) as entekhab, code_a, code_sh, code_b, code_da from FENSAROAllBak.dbo.dehyari order by code_a, code_sh, code_b, code_da, code_dy", ClsFunction.DataType.DataTable)
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dtab
+        Dim names() As String = {"code_dy", "name_dy", "entekhab", "code_a", "code_sh", "code_b", "code_da"}
+        For n As Integer = 0 To Math.Min(names.Length, DataGridView1.Columns.Count) - 1
+            DataGridView1.Columns(n).DataPropertyName = names(n)
+        Next
+        Try
+            DataGridView1.CurrentCell = Nothing
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Copies the villages in code_dy from the backup database FENSAROAllBak into the company
+    ''' database (Frm_Restore calls it after restoring the backup); the copy is ImportDataOlde's.
+    ''' </summary>
+    Public Sub ImportData()
+        ImportDataOlde()
+    End Sub
+
 End Class

@@ -137,9 +137,9 @@ Partial Public Class Frm_ExportToexcelBodje1
                             ' act as path separators. The leading title word is also dropped.
                             Excel.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & Trim(data_code_a.Rows(i).Item(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - اصلاحيه درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx")
                         Catch ex As Exception
-                            ' Compare mode 1 makes the match case-insensitive. Other exceptions
+                            ' Text comparison makes the match case-insensitive. Other exceptions
                             ' are caught without changing conteroller.
-                            If InStr(ex.Message, "Cannot access", 1) = 1 Then
+                            If InStr(ex.Message, "Cannot access", CompareMethod.Text) = 1 Then
                                 conteroller = False
                             End If
                         End Try
