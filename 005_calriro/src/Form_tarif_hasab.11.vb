@@ -280,4 +280,27 @@ Partial Public Class Form_tarif_hasab
         db_moein_show()
         reset_moein()
     End Sub
+    ''' <summary>
+    ''' Saves a sub-ledger account for a village (NoeMali 3). As sabt_tDeh does one level down, a
+    ''' ledger that has no sub-ledger yet must not carry postings of its own (sanad2 lines with
+    ''' code_m 0, revenue lines with code_m_daramad 0); the save itself is sabt_mSh's, whose
+    ''' budget-code rules skip NoeMali 3.
+    ''' </summary>
+    Private Sub sabt_mDeh()
+        If code_g >= 1 And code_k >= 1 Then
+            Dim w As String = " and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+            Dim org() As Object = {"@g", code_g, "@k", code_k, "@code_a", set_data.code_a, "@code_sh", set_data.code_sh, "@code_b", set_data.code_b, "@code_da", set_data.code_da, "@code_dy", set_data.code_dy}
+            If QryTable("select code_m from moein_hasab where code_g=@g and code_k=@k" & w, org).Rows.Count < 1 Then
+                Dim used As DataTable = QryTable("select code_k from sanad2 where code_g=@g and code_k=@k and code_m=0" & w & _
+                    " union select code_k_daramad from daryaft_daramad where code_g_daramad=@g and code_k_daramad=@k and code_m_daramad=0" & w & _
+                    " union select code_k_daramad from daramad_daramad where code_g_daramad=@g and code_k_daramad=@k and code_m_daramad=0" & w, org)
+                If used.Rows.Count > 0 Then
+                    Pmsgbox.ShowMessage(1, "حساب کل فوق استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
+            End If
+        End If
+        sabt_mSh()
+    End Sub
+
 End Class
