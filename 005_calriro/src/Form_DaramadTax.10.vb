@@ -46,7 +46,7 @@ Partial Public Class Form_DaramadTax
             End Try
 
 
-            Dim ds_R As New ds_Report.DataSetSoratRiz
+            Dim ds_R As New DataSetSoratRiz
 
 
 
@@ -171,7 +171,7 @@ Partial Public Class Form_DaramadTax
             End Try
 
 
-            Dim ds_R As New ds_Report.DataSetSoratRiz
+            Dim ds_R As New DataSetSoratRiz
 
 
 

@@ -399,4 +399,202 @@ Partial Public Class Form_DaramadTax
         If e.KeyCode = Keys.Up Then Me.ActiveControl = TIdBank
 
     End Sub
+#Region "sheet routines"
+
+    ''' <summary>Sheet date check, as Form_sorataglam2.chek_date, over DaramadTax1.</summary>
+    Public Function chek_date(ByVal date_s As String) As Boolean
+        Return SanadDateCheck.Check(date_s, "DaramadTax1", TextBox1.Text, TextBox2, Form_sanad_ha1a.TestControlDate())
+    End Function
+
+    ''' <summary>Next free sheet number in DaramadTax1.</summary>
+    Public Function max_cod() As Integer
+        Return SanadDateCheck.MaxCode("DaramadTax1")
+    End Function
+
+    Private Function SheetCommand(ByVal sql As String) As SqlCommand
+        Dim cmd As New SqlCommand(sql, ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_s", Val(TextBox1.Text))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+        Return cmd
+    End Function
+
+    Private Const SheetWhere As String = " code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+
+    Private Function SheetTable(ByVal sql As String) As DataTable
+        Dim tb As New DataTable
+        Using da As New SqlDataAdapter(SheetCommand(sql))
+            da.Fill(tb)
+        End Using
+        Return tb
+    End Function
+
+    ''' <summary>
+    ''' Shows the lines of sheet TextBox1 (DaramadTax2) in the grid's column order, the totals in
+    ''' the amount boxes, and the voucher of the sheet (DaramadTax1.IdSanad) in t4; a sheet with a
+    ''' voucher cannot have its header changed.
+    ''' </summary>
+    Public Sub db_show()
+        Try
+            Dim lines As DataTable = SheetTable("select *, ROW_NUMBER() OVER(ORDER BY r) AS Row, round(tadad*mab_bad,0) as mab_kol from DaramadTax2 where " & SheetWhere & " order by r")
+            DataGridView1.DataSource = Nothing
+            DataGridView1.AutoGenerateColumns = False
+            DataGridView1.DataSource = lines
+            Dim names() As String = {"Row", "Entekhab", "code_h", "code_mh", "NameKala", "VahedKala", "sharh_articl", "tadad", "mab_bad", "mab_kol", "takhfif", "mab_khales", "mab_arzesh", "mab_pardakht", _
+                                     "code_g", "code_k", "code_m", "code_t", "code_t2", "code_goroh", "code_zirgoroh", "r", "code_hp", "id_moshtari", "date_s", "code_ssanad", _
+                                     "code_gP", "code_kP", "code_mP", "code_tP", "code_t2P", "RSanad", "noe_kala", "noe_moamele", "code_m1", "code_m2", "code_m3", "gv", "zv", "mv1", "mv2", "mv3"}
+            For n As Integer = 0 To Math.Min(names.Length, DataGridView1.Columns.Count) - 1
+                DataGridView1.Columns(n).DataPropertyName = names(n)
+            Next
+            Try
+                DataGridView1.CurrentRow.Selected = False
+            Catch ex As Exception
+            End Try
+            Dim kol, takhfif, khales, arzesh, pardakht As Decimal
+            For Each r As DataRow In lines.Rows
+                kol += CDec(Val(r("mab_kol").ToString)) : takhfif += CDec(Val(r("takhfif").ToString))
+                khales += CDec(Val(r("mab_khales").ToString)) : arzesh += CDec(Val(r("mab_arzesh").ToString))
+                pardakht += CDec(Val(r("mab_pardakht").ToString))
+            Next
+            TextboxX_fensaro1.Text = Math.Round(kol).ToString
+            TextboxX_fensaro2.Text = Math.Round(takhfif).ToString
+            TextboxX_fensaro5.Text = Math.Round(khales).ToString
+            TextboxX_fensaro3.Text = Math.Round(arzesh).ToString
+            TextboxX_fensaro4.Text = Math.Round(pardakht).ToString
+            TextboxX_chekad4.Text = Math.Round(pardakht).ToString
+            Dim head As DataTable = SheetTable("select IdSanad, RSanad from DaramadTax1 where " & SheetWhere)
+            t4.Text = If(head.Rows.Count > 0, head.Rows(0)("IdSanad").ToString.Trim, "")
+            If Val(t4.Text) = 0 Then t4.Text = ""
+            Dim locked As Boolean = t4.Text <> ""
+            For Each c As Control In New Control() {TextBox2, TextBoxX4, TIdBank, ComboBox19, ComboBox1, TextBox3}
+                c.Enabled = Not locked
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>Writes the grid's current line back to DaramadTax2 (row r in cell 21), as Form_sorataglam2.sabt2.</summary>
+    Public Sub sabt2()
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim c As DataGridViewCellCollection = DataGridView1.CurrentRow.Cells
+        Dim txt = Function(i As Integer) If(c(i).Value Is Nothing OrElse IsDBNull(c(i).Value), "", c(i).Value.ToString.Trim)
+        Dim num = Function(i As Integer) Val(txt(i).Replace(",", ""))
+        Dim cmd As SqlCommand = SheetCommand("update DaramadTax2 set gv=@gv,zv=@zv,mv1=@mv1,mv2=@mv2,mv3=@mv3,date_s=@date_s,Entekhab=@Entekhab,code_hp=@code_hp,code_gP=@code_gP,code_kP=@code_kP,code_mP=@code_mP,code_tP=@code_tP,code_t2P=@code_t2P," & _
+            "code_h=@code_h,code_g=@code_g,code_k=@code_k,code_m=@code_m,code_t=@code_t,code_t2=@code_t2,code_mh=@code_mh,sharh_articl=@sharh_articl,tadad=@tadad,mab_bad=@mab_bad,code_h_m=@code_h_m,code_goroh=@code_goroh,code_zirgoroh=@code_zirgoroh," & _
+            "NameKala=@NameKala,VahedKala=@VahedKala,takhfif=@takhfif,mab_khales=@mab_khales,mab_arzesh=@mab_arzesh,mab_pardakht=@mab_pardakht,id_moshtari=@id_moshtari,noe_kala=@noe_kala,noe_moamele=@noe_moamele,code_m1=@code_m1,code_m2=@code_m2,code_m3=@code_m3 " & _
+            "where " & SheetWhere & " and r=@r")
+        With cmd.Parameters
+            .AddWithValue("@r", num(21)) : .AddWithValue("@gv", num(37)) : .AddWithValue("@zv", num(38)) : .AddWithValue("@mv1", num(39)) : .AddWithValue("@mv2", num(40)) : .AddWithValue("@mv3", num(41))
+            .AddWithValue("@date_s", txt(24)) : .AddWithValue("@Entekhab", txt(1) = "True" Or txt(1) = "1")
+            .AddWithValue("@code_hp", txt(22)) : .AddWithValue("@code_gP", num(26)) : .AddWithValue("@code_kP", num(27)) : .AddWithValue("@code_mP", num(28)) : .AddWithValue("@code_tP", num(29)) : .AddWithValue("@code_t2P", num(30))
+            .AddWithValue("@code_h", txt(2)) : .AddWithValue("@code_g", num(14)) : .AddWithValue("@code_k", num(15)) : .AddWithValue("@code_m", num(16)) : .AddWithValue("@code_t", num(17)) : .AddWithValue("@code_t2", num(18))
+            .AddWithValue("@code_mh", txt(3)) : .AddWithValue("@sharh_articl", txt(6)) : .AddWithValue("@tadad", num(7)) : .AddWithValue("@mab_bad", num(8))
+            .AddWithValue("@code_h_m", If(txt(2) <> "", txt(2) & txt(3), ""))
+            .AddWithValue("@code_goroh", num(19)) : .AddWithValue("@code_zirgoroh", num(20)) : .AddWithValue("@NameKala", txt(4)) : .AddWithValue("@VahedKala", txt(5))
+            .AddWithValue("@takhfif", num(10)) : .AddWithValue("@mab_khales", num(11)) : .AddWithValue("@mab_arzesh", num(12)) : .AddWithValue("@mab_pardakht", num(13))
+            .AddWithValue("@id_moshtari", Val(TextBoxX3.Text.Trim)) : .AddWithValue("@noe_kala", ComboBox19.Text.Trim) : .AddWithValue("@noe_moamele", ComboBox1.Text.Trim)
+            .AddWithValue("@code_m1", num(34)) : .AddWithValue("@code_m2", num(35)) : .AddWithValue("@code_m3", num(36))
+        End With
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Drops the empty lines (no amount or no account) of the sheet this form created, and the header when no line is left.</summary>
+    Private Sub del_k()
+        If Val(TextBox1.Text) <> id Then Exit Sub
+        SheetCommand("delete from DaramadTax2 where " & SheetWhere & " and (mab_bad=0 or tadad=0 or code_h='0' or code_h is null or code_h='')").ExecuteNonQuery()
+        SheetCommand("delete from DaramadTax1 where " & SheetWhere & " and code_s not in (select code_s from DaramadTax2 where " & SheetWhere & ")").ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Deletes sheet TextBox1 (header and lines) after confirmation; a sheet with a voucher must be returned first (b_sabt).</summary>
+    Private Sub del()
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        If Trim(t4.Text) <> "" Then
+            Pmsgbox.ShowMessage(1, " برگه شماره " & TextBox1.Text & " سند خورده است، لطفا ابتدا آن را برگشت دهید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید برگه شماره " & TextBox1.Text & " حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then Exit Sub
+        SheetCommand("delete from DaramadTax2 where " & SheetWhere).ExecuteNonQuery()
+        SheetCommand("delete from DaramadTax1 where " & SheetWhere).ExecuteNonQuery()
+        TextBox1.Text = ""
+        db_show()
+    End Sub
+
+    ''' <summary>
+    ''' Returns the sheet's voucher (t4): refused when accounts are closed, the voucher is open by
+    ''' another user or already posted; else its lines (noe_atf 'درآمد پایانه', sh_atf = sheet) are
+    ''' removed and the sheet is marked as without voucher.
+    ''' </summary>
+    Private Sub b_sabt()
+        If Trim(t4.Text) = "" Then
+            Pmsgbox.ShowMessage(1, " برگه شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If SheetTable("select code_s from sanad where (noe='1' or noe='2') and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy").Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim open As New SqlCommand("select NameKarbar from FrmFlagShow where FrmName='Form_sanad_h' and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
+        For Each p As SqlParameter In SheetCommand("").Parameters
+            open.Parameters.AddWithValue(p.ParameterName, p.Value)
+        Next
+        open.Parameters.AddWithValue("@code", Val(t4.Text))
+        Dim who As New DataTable
+        Using da As New SqlDataAdapter(open)
+            da.Fill(who)
+        End Using
+        If who.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, " سند شماره " & t4.Text & " توسط کاربر " & who.Rows(0)(0).ToString.Trim & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim voucher As SqlCommand = SheetCommand("select sabt_m from sanad1 where code_s=@sanad and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
+        voucher.Parameters.AddWithValue("@sanad", Val(t4.Text))
+        Dim v As New DataTable
+        Using da As New SqlDataAdapter(voucher)
+            da.Fill(v)
+        End Using
+        If v.Rows.Count > 0 AndAlso v.Rows(0)(0).ToString = "True" Then
+            Pmsgbox.ShowMessage(1, "  سند شماره  " & t4.Text & " ثبت شده است لطفا سند فوق را برگشت دهید  ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید برگه شماره " & TextBox1.Text & " برگشت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then Exit Sub
+        Dim cmd As SqlCommand = SheetCommand("delete from sanad2 where code_s=@sanad and sh_atf=@sh_atf and noe_atf=N'درآمد پایانه' and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy; " & _
+                                             "update DaramadTax1 set IdSanad='', RSanad=0 where " & SheetWhere & "; update DaramadTax2 set RSanad=0, code_ssanad=0 where " & SheetWhere)
+        cmd.Parameters.AddWithValue("@sanad", Val(t4.Text))
+        cmd.Parameters.AddWithValue("@sh_atf", Trim(TextBox1.Text))
+        cmd.ExecuteNonQuery()
+        t4.Text = ""
+        RSanad = 0
+        db_show()
+    End Sub
+
+    ''' <summary>
+    ''' Itemised statement (صورت ریز اقلام) of sheet TextBox1: the village, header and lines go into
+    ''' DataSetSoratRiz and the report viewer shows them.
+    ''' </summary>
+    Private Sub print()
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        Dim ds As New DataSetSoratRiz
+        Dim fill = Sub(table As String, sql As String)
+                       Using da As New SqlDataAdapter(SheetCommand(sql))
+                           Try
+                               da.Fill(ds.Tables(table))
+                           Catch ex As Exception
+                           End Try
+                       End Using
+                   End Sub
+        fill("dehyari", "select * from dehyari where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
+        fill("sorataglam1", "select * from DaramadTax1 where " & SheetWhere)
+        fill("sorataglam2", "select * from DaramadTax2 where " & SheetWhere & " order by r")
+        Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        rpt.SetDataSource(ds)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
+        Form_gozaresh.ShowDialog()
+    End Sub
+
+#End Region
+
 End Class

@@ -324,4 +324,66 @@ Partial Public Class set_data
 
         Next ii
     End Sub
+    ''' <summary>
+    ''' Gives the village revenue budget lines (group 6) of fiscal year idsalmali the shares of the
+    ''' coding workbook of year sal (buffer\&lt;sal&gt;.xls, sheet tafsili_hasab2, column Darsad),
+    ''' the same values InsertCoding stores for a new year. Form_salmali calls it after it copied
+    ''' the previous year's lines, whose shares are the old ones. An unreadable workbook changes
+    ''' nothing.
+    ''' </summary>
+    Public Shared Sub Updatedarsad99daramadNew(ByVal idsalmali As Integer, ByVal sal As Integer)
+        Dim dt As New DataTable
+        Try
+            Dim da As New OleDbDataAdapter("Select * From [tafsili_hasab2$]", "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & buffer & "\" & sal & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'")
+            da.Fill(dt)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        If Not dt.Columns.Contains("Darsad") Then Exit Sub
+        For Each r As DataRow In dt.Rows
+            If Val(r("code_g").ToString) <> 6 Then Continue For
+            Dim cmd As New SqlCommand("update budje_pishnahadi_daramad set sahm_jari=@darsad, sahm_jari_m=@darsad, sahm_jarie_motamem_p=@darsad, sahm_jarie_motamem=@darsad " & _
+                                      " where salmali=@salmali and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+            cmd.Parameters.AddWithValue("@darsad", Val(Trim(r("Darsad").ToString)))
+            cmd.Parameters.AddWithValue("@salmali", idsalmali)
+            cmd.Parameters.AddWithValue("@g", 6)
+            cmd.Parameters.AddWithValue("@k", Val(r("code_k").ToString))
+            cmd.Parameters.AddWithValue("@m", Val(r("code_m").ToString))
+            cmd.Parameters.AddWithValue("@t", Val(r("code_t").ToString))
+            cmd.Parameters.AddWithValue("@t2", Val(r("code_t2").ToString))
+            cmd.Parameters.AddWithValue("@code_a", code_a)
+            cmd.Parameters.AddWithValue("@code_sh", code_sh)
+            cmd.Parameters.AddWithValue("@code_b", code_b)
+            cmd.Parameters.AddWithValue("@code_da", code_da)
+            cmd.Parameters.AddWithValue("@code_dy", code_dy)
+            Try
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Checks the accounts the payroll vouchers of the chosen organisation post to (p_ep_hasab:
+    ''' the salary-payable account *hp and the advance account *alalhasabh) against the chart of
+    ''' the chosen fiscal year, and fills the missing detail-2 code of a link (code_t2hp /
+    ''' code_t2alalhasabh NULL, as links written before detail-2 accounts existed hold them) with 0,
+    ''' so the voucher join on hasab_kol finds the account. Runs when a year is chosen and, for
+    ''' user 110, at start.
+    ''' </summary>
+    Public Shared Sub SetHesabAsnadHogogi()
+        If code_a Is Nothing Then Exit Sub
+        Dim cmd As New SqlCommand("update p_ep_hasab set code_t2hp=0 where code_t2hp is null and code_ghp is not null and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy; " & _
+                                  "update p_ep_hasab set code_t2alalhasabh=0 where code_t2alalhasabh is null and code_galalhasabh is not null and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", code_a)
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class
