@@ -62,4 +62,27 @@ Partial Public Class Form_Daftare_Hesab
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Empties the account and the account range, brings the combos back to their first item
+    ''' (ComboBox3 to its second), date mode, and clears the chosen dependent group (g, z, cm1..3),
+    ''' as Form_Daftare_Kol11.reset.
+    ''' </summary>
+    Private Sub reset()
+        RadioButton1.Checked = True
+        RadioButton2.Checked = True
+        For Each tb As TextBox In New TextBox() {TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBoxX1, TextBoxX2}
+            tb.Clear()
+        Next
+        If ComboBox2.Items.Count > 0 Then ComboBox2.Text = Trim(ComboBox2.Items(0).ToString)
+        If ComboBox3.Items.Count > 1 Then ComboBox3.Text = Trim(ComboBox3.Items(1).ToString)
+        If ComboBox1.Items.Count > 3 Then ComboBox1.SelectedIndex = 3
+        CheckBoxX1.Checked = False
+        g = 0 : z = 0 : cm1 = 0 : cm2 = 0 : cm3 = 0
+        g1 = 0 : k1 = 0 : m1 = 0 : t1 = 0 : t12 = 0
+        ch1.Checked = True
+        ch2.Checked = True
+        ch3.Checked = True
+        TextBox5.Focus()
+    End Sub
+
 End Class

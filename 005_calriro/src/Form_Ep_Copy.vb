@@ -420,4 +420,13 @@ Partial Public Class Form_Ep_Copy
 
 #End Region
 
+    ''' <summary>Empties the source and target accounts for the next copy.</summary>
+    Private Sub reset()
+        For Each tb As Control In New Control() {t1, t2, t3, t4, t5, t6, t7, t8, t9, t10, t11, t12, t13, t14, n1, n2, n3, n4, n5, n6, n7, n8, n9, n10, n11, n12, n13, n14}
+            tb.Text = ""
+        Next
+        number_halat = ""
+        t1.Focus()
+    End Sub
+
 End Class

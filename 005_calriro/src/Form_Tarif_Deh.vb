@@ -398,4 +398,23 @@ Partial Public Class Form_Tarif_Deh
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Empties the village entry (codes and names, details, picture, tax-system fields) for a new
+    ''' village, keeping the list's search filters, and reloads the list.
+    ''' </summary>
+    Private Sub reset()
+        For Each tb As TextBox In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10, TextBox11, TextBox12, TextBox13, TextBox14}
+            tb.Clear()
+        Next
+        For Each c As Control In New Control() {Jamiyat, Kanevar, Email, NameLatin, ShenaseMaliyati, KilidKhososi, sh_egtasadi, KilidOmomi}
+            c.Text = ""
+        Next
+        For Each cb As CheckBox In New CheckBox() {Bostan, AtashNeshani, GameZobale, HamleZpbale, GolzarShohada, Aramestan, Gasalkhane}
+            cb.Checked = False
+        Next
+        PictureBox1.Image = Nothing
+        db_show()
+        TextBox1.Focus()
+    End Sub
+
 End Class
