@@ -19,15 +19,12 @@ Public Class CompanyTests
         Next
     End Sub
 
-    ' Waits on the SQL Server stand-in: the form copies the template to buffer\Data\<name> (Mono's
-    ' MONO_IOMAP finds the existing bin/data), while the stand-in looks the attach path up with its
-    ' case (bin/Data), so the attach fails and the form reports "خطا در ایجاد دیتابیس".
-    <Fact(Skip:="the stand-in's CREATE DATABASE FOR ATTACH reads the path case-sensitively (Data vs data)")>
+    <Fact>
     Public Sub NewCompanyGetsItsOwnDatabaseFromTheTemplate()
         SignedIn.Connect()
         Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
         vorod.sting1 = "127.0.0.1"
-        vorod.buffer = IO.Path.GetFullPath(IO.Path.Combine(GetType(Frm_vorod).Assembly.Location, "..", "..", "..", "..", "..", "bin"))
+        vorod.buffer = IO.Path.GetFullPath(IO.Path.Combine(New Uri(GetType(Frm_vorod).Assembly.CodeBase).LocalPath, "..", "..", "..", "..", "..", "bin"))
         Dim db As String = "TestCo" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim f As New Frm_EP_Company1
         SetText(f, "t1", "شرکت آزمایشی")

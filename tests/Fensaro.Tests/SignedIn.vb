@@ -19,5 +19,10 @@ Module SignedIn
             set_data.con.ConnectionString = "server=127.0.0.1; database=FensaroCompany; " & login
             set_data.con.Open()
         End If
+        ' The start's upgrade (Frm_vorod.Lode) adds this column to the system database.
+        Try
+            objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[shercat] ADD [pishfarz] [bit]  NOT NULL CONSTRAINT [DF_shercat_pishfarz] DEFAULT ((0))", ClsFunction.DataType.DataTable)
+        Catch ex As Exception
+        End Try
     End Sub
 End Module
