@@ -1,15 +1,12 @@
 ''' <summary>
-''' Form_Motamem_Budge: a form other forms open; it holds the controls and values they set and read.
+''' Form_Motamem_Budge: the budget supplement (ثبت متمم بودجه). It edits the same approved amounts of
+''' boje_kol (mab_m) as Form_Sabte_Budge, so it is that form under its own title.
 ''' </summary>
 Public Class Form_Motamem_Budge
-    Inherits System.Windows.Forms.Form
-
+    Inherits Form_Sabte_Budge
 
     Public Sub New()
         Name = "Form_Motamem_Budge"
-        Text = "Form_Motamem_Budge"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
+        Text = "ثبت متمم بودجه"
     End Sub
 End Class

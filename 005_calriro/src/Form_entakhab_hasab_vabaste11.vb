@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Form_entakhab_hasab_vabaste11: a form other forms open; it holds the controls and values they set and read.
 ''' </summary>
-Public Class Form_entakhab_hasab_vabaste11
+Partial Public Class Form_entakhab_hasab_vabaste11
     Inherits System.Windows.Forms.Form
 
     Public dtab As New DataTable
