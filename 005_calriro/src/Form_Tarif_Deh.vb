@@ -375,4 +375,46 @@ Partial Public Class Form_Tarif_Deh
     End Sub
 
 
+    ''' <summary>
+    ''' Lists the villages (show_dehyari) under the code filter s1 or the name filter s2, in the
+    ''' grid's column order: village code and name, the names of district, county part, county and
+    ''' province, their codes, grade, the chosen flag and the tax-system fields.
+    ''' </summary>
+    Private Sub db_show()
+        Dim dtab As DataTable = objDbfunctions.FunQry("select code_dy, name_dy, name_da, name_b, name_sh, name_a, code_a, code_sh, code_b, code_da, Daraje, sabt, NameLatin, ShenaseMaliyati, KilidKhososi, sh_egtasadi, KilidOmomi from show_dehyari where 1=1 " & s1 & s2 & " order by code_a, code_sh, code_b, code_da, code_dy", ClsFunction.DataType.DataTable)
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dtab
+        Dim names() As String = {"code_dy", "name_dy", "name_da", "name_b", "name_sh", "name_a", "code_a", "code_sh", "code_b", "code_da", "Daraje", "sabt", "", "NameLatin", "ShenaseMaliyati", "KilidKhososi", "sh_egtasadi", "KilidOmomi"}
+        For n As Integer = 0 To Math.Min(names.Length, DataGridView1.Columns.Count) - 1
+            If names(n) <> "" Then DataGridView1.Columns(n).DataPropertyName = names(n)
+        Next
+        Dim DgvCellStyle As New DataGridViewCellStyle()
+        DgvCellStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = DgvCellStyle
+        Try
+            DataGridView1.CurrentCell = Nothing
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Empties the village entry (codes and names, details, picture, tax-system fields) for a new
+    ''' village, keeping the list's search filters, and reloads the list.
+    ''' </summary>
+    Private Sub reset()
+        For Each tb As TextBox In New TextBox() {TextBox1, TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox9, TextBox10, TextBox11, TextBox12, TextBox13, TextBox14}
+            tb.Clear()
+        Next
+        For Each c As Control In New Control() {Jamiyat, Kanevar, Email, NameLatin, ShenaseMaliyati, KilidKhososi, sh_egtasadi, KilidOmomi}
+            c.Text = ""
+        Next
+        For Each cb As CheckBox In New CheckBox() {Bostan, AtashNeshani, GameZobale, HamleZpbale, GolzarShohada, Aramestan, Gasalkhane}
+            cb.Checked = False
+        Next
+        PictureBox1.Image = Nothing
+        db_show()
+        TextBox1.Focus()
+    End Sub
+
 End Class
