@@ -754,6 +754,7 @@ CREATE TABLE [dbo].[hasab_kol] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
     [id] int NULL,
     [code] numeric(18, 0) NULL,
     [noe_vabaste] int NULL,

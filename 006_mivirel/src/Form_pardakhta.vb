@@ -448,5 +448,176 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
+    ' Runs one statement on this payment (@code_p) of the fiscal year; @sanad is its voucher.
+    Private Function pardakht_qry(ByVal sql As String) As DataTable
+        Dim da As New SqlDataAdapter(sql, Form_voroda.con)
+        da.SelectCommand.Parameters.AddWithValue("@code_p", CStr(Val(TextBox1.Text)))
+        da.SelectCommand.Parameters.AddWithValue("@sanad", Val(TextBox10.Text))
+        da.SelectCommand.Parameters.AddWithValue("@noe_atf", "پرداخت")
+        da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
 
+    ' True while this window holds the payment's lock (TextBox22); otherwise the user is told.
+    Private Function test_baz() As Boolean
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
+            Pmsgbox.ShowMessage(1, " کد شماره " & TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Starts a new payment. As when closing, an entered but unregistered payment is kept and the
+    ''' user is told. The code box's own reset does the work: -1 is cleared silently, which
+    ''' releases the old payment and fills the defaults.
+    ''' </summary>
+    Private Sub ne1()
+        If Trim(TextBox10.Text) <> "" Or Trim(TextBox1.Text) = "" Or Trim(TextBox4.Text) = "" Then
+            TextBox1.Text = "-1"
+            Me.ActiveControl = TextBox2
+            TextBox2.SelectionStart = Len(TextBox2.Text)
+        Else
+            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the customers' cheques waiting in the cash box (chek_nazde_sandog) under this payment
+    ''' (pardakht3), unticked, for the user to choose the ones paid over.
+    ''' </summary>
+    Private Sub entakhab_chek()
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        sabt3()
+        Dim r As Integer = Val(pardakht_qry("SELECT max(r) FROM pardakht3 where code_p=@code_p and salmali=@salmali").Rows(0)(0).ToString)
+        For Each row As DataRow In pardakht_qry("SELECT * FROM chek_nazde_sandog where salmali=@salmali and code_chek not in (select code_chek from pardakht3 where code_p=@code_p and salmali=@salmali and code_chek is not null)").Rows
+            r += 1
+            Dim cmd As New SqlCommand("insert into pardakht3(salmali,code_p,r,mab_chek,sh_chek,date_chek,date_daryaft,sh_jari,name_bank,code_pay,name_pay,daryaft,sanad_daryaft,entakhab,code_chek,code_daryaft,name_daryaft)" &
+                                      "values(@salmali,@code_p,@r,@mab_chek,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bank,@code_pay,@name_pay,@daryaft,@sanad_daryaft,@entakhab,@code_chek,@code_daryaft,@name_daryaft)", Form_voroda.con)
+            cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+            cmd.Parameters.AddWithValue("@code_p", CStr(Val(TextBox1.Text)))
+            cmd.Parameters.AddWithValue("@r", r)
+            cmd.Parameters.AddWithValue("@mab_chek", Val(row("mablag").ToString))
+            cmd.Parameters.AddWithValue("@entakhab", False)
+            cmd.Parameters.AddWithValue("@name_bank", row("name_bang"))
+            For Each c As String In New String() {"sh_chek", "date_chek", "date_daryaft", "sh_jari", "code_pay", "name_pay", "daryaft", "sanad_daryaft", "code_chek", "code_daryaft", "name_daryaft"}
+                cmd.Parameters.AddWithValue("@" & c, row(c))
+            Next
+            cmd.ExecuteNonQuery()
+        Next
+        db1_show()
+        sum_k()
+    End Sub
+
+    ''' <summary>
+    ''' Registers the payment: saves it, drops unfinished cheque lines and unticked customer
+    ''' cheques, and opens the voucher dialog (Form_sabt_sanada posts it and fills TextBox10). Once
+    ''' posted, the company cheques go to the uncollected list and the ticked customer cheques
+    ''' leave the cash box.
+    ''' </summary>
+    Private Sub sabt_a()
+        If Not test_baz() Then Exit Sub
+        If Trim(TextBox10.Text) <> "" Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & Val(TextBox1.Text) & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If ClsFunction.test_bastan_salmali(Val(Form_main.TextBox5.Text)) = False Then Exit Sub
+        Try
+            DataGridView2.EndEdit()
+        Catch ex As Exception
+        End Try
+        sabt3()
+        pardakht_qry("delete from pardakht2 where code_p=@code_p and salmali=@salmali and (mab_chek=0 or mab_chek is null or name_bank='' or name_bank is null or sh_chek='0' or sh_chek is null)")
+        pardakht_qry("delete from pardakht3 where code_p=@code_p and salmali=@salmali and (entakhab=0 or entakhab is null)")
+        db_show()
+        db1_show()
+        sum_k()
+        sabt1()
+        If Trim(TextBox6.Text) = "" Or Trim(TextBox3.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Val(Replace(TextBox4.Text, ",", "")) = 0 Or Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
+            Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Form_sabt_sanada.ShowDialog()
+        If Trim(TextBox10.Text) <> "" Then
+            sabt6()
+            sabt4()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Takes a registered payment back while its voucher is not yet registered itself: removes the
+    ''' payment's lines from the voucher (and the voucher if nothing else is on it), the company
+    ''' cheques from the uncollected list, and returns the customer cheques to the cash box.
+    ''' </summary>
+    Private Sub b_sabt()
+        If Not test_baz() Then Exit Sub
+        If Trim(TextBox10.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & Val(TextBox1.Text) & " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If ClsFunction.test_bastan_salmali(Val(Form_main.TextBox5.Text)) = False Then Exit Sub
+        Dim s1 As DataTable = pardakht_qry("SELECT sabt FROM sanad1 where code_s=@sanad and salmali=@salmali")
+        If s1.Rows.Count > 0 AndAlso s1.Rows(0)(0).ToString.ToLower = "true" Then
+            Pmsgbox.ShowMessage(1, "  سند شماره  " & TextBox10.Text & " ثبت شده است لطفا سند فوق را برگشت دهید  ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم شماره " & TextBox1.Text & " برگشت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        pardakht_qry("delete from sanad2 where code_s=@sanad and sh_atf=@code_p and noe_atf=@noe_atf and salmali=@salmali")
+        pardakht_qry("delete from sanad1 where code_s=@sanad and salmali=@salmali and code_s not in (select code_s from sanad2 where salmali=@salmali)")
+        pardakht_qry("delete from chek_vosolnashode_shercat where pay=@code_p and salmali=@salmali")
+        pardakht_qry("insert into chek_nazde_sandog(salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,daryaft,sanad_daryaft,code_chek,code_daryaft,name_daryaft) " &
+                     "select salmali,(select isnull(max(r),0) from chek_nazde_sandog where salmali=@salmali)+r,mab_chek,sh_chek,date_chek,date_daryaft,sh_jari,name_bank,code_pay,name_pay,daryaft,sanad_daryaft,code_chek,code_daryaft,name_daryaft from pardakht3 where code_p=@code_p and salmali=@salmali and entakhab=1")
+        pardakht_qry("delete from chek_vagozarshode_moshtary where pay=@code_p and salmali=@salmali")
+        pardakht_qry("update pardakht1 set sanad=NULL where code_p=@code_p and salmali=@salmali")
+        TextBox10.Clear()
+    End Sub
+
+    ''' <summary>Deletes the open payment (header, company and customer cheque lines) while it is not registered.</summary>
+    Private Sub del()
+        If Not test_baz() Then Exit Sub
+        If Val(TextBox10.Text) <> 0 Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & Val(TextBox1.Text) & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم شماره " & TextBox1.Text & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+            pardakht_qry("delete from pardakht2 where code_p=@code_p and salmali=@salmali")
+            pardakht_qry("delete from pardakht3 where code_p=@code_p and salmali=@salmali")
+            pardakht_qry("delete from pardakht1 where code_p=@code_p and salmali=@salmali")
+            TextBox4.Clear()
+            ne1()
+        End If
+    End Sub
+
+    ''' <summary>Prints the registered payment (report pardakht), its total spelled out through the mab table as the receipt does.</summary>
+    Private Sub print()
+        If Trim(TextBox10.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim mablag As String = Trim(Replace(TextBox4.Text, ",", ""))
+        Dim madrak As String = ""
+        If Len(mablag) > 3 And Len(mablag) < 16 Then
+            madrak = Form_entegal_anbar_m.Adad(CDbl(Mid(mablag, 1, Len(mablag) - 3) & "000"))
+            Dim seh As String = Trim(Form_entegal_anbar_m.Three(CInt(Mid(mablag, Len(mablag) - 2, 3))))
+            If seh <> "" Then madrak &= " و " & seh
+            madrak &= " ریال"
+        ElseIf Len(mablag) > 0 And Len(mablag) <= 3 Then
+            madrak = Form_entegal_anbar_m.Three(CInt(Val(mablag))) & " ریال"
+        End If
+        Dim cmd As New SqlCommand(" update mab set mab=@mab ", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@mab", madrak)
+        cmd.ExecuteNonQuery()
+        Dim rpt As New pardakht
+        seting(rpt, "", "", "", "")
+        rpt.RecordSelectionFormula = "{pardakht1.salmali}=" & Val(codesalmali) & " and {pardakht1.code_p}='" & Val(TextBox1.Text) & "'"
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
+        Form_gozaresh.ShowDialog()
+    End Sub
 End Class

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.String
 Imports Microsoft.Office.Interop
 Imports System.Data.OleDb
 Imports CrystalDecisions.CrystalReports.Engine

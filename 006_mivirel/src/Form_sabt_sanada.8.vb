@@ -13,7 +13,7 @@ Partial Public Class Form_sabt_sanada
         If Me.DataGridView2.Rows.Count > 0 Then
             ' A grid with rows but no selected current row gets the same message as an empty grid.
             If Me.DataGridView2.CurrentRow.Selected = False Then
-                Call(Pmsgbox.ShowMessage(1, "لطفا سند مورد نظر را انتخاب کنید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly))
+                Call Pmsgbox.ShowMessage(1, "لطفا سند مورد نظر را انتخاب کنید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Else
 
                 Dim adapter As New SqlClient.SqlDataAdapter
@@ -119,13 +119,13 @@ Partial Public Class Form_sabt_sanada
 
                     Me.Close()
                 Else
-                    Call(Pmsgbox.ShowMessage(1, " سند شماره " & Trim(Me.DataGridView2.CurrentRow.Cells(0).Value.ToString) & "قبلا باز شده است ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly))
+                    Call Pmsgbox.ShowMessage(1, " سند شماره " & Trim(Me.DataGridView2.CurrentRow.Cells(0).Value.ToString) & "قبلا باز شده است ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End If
 
                 ds = Nothing
             End If
         Else
-            Call(Pmsgbox.ShowMessage(1, "لطفا سند مورد نظر را انتخاب کنید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly))
+            Call Pmsgbox.ShowMessage(1, "لطفا سند مورد نظر را انتخاب کنید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
     End Sub
 

@@ -237,5 +237,58 @@ Partial Public Class Form_sabt_sanada
         DataGridView2.CurrentRow.Selected = True
     End Sub
 
+    ''' <summary>
+    ''' Opens a new voucher dated today (Form_main.data1), as ne_sabt_chek_moshtary1 does, for a
+    ''' cheque posting that gets a voucher of its own (F2). The date may not precede the year's last
+    ''' voucher. The new voucher becomes the current row of DataGridView2, so the posting routine of
+    ''' the chosen-voucher case then writes its lines onto it, numbered from 1.
+    ''' </summary>
+    Private Function sanad_jadid() As Boolean
+        Dim tarikh As String = RTrim(Form_main.data1)
+        Dim da As New SqlClient.SqlDataAdapter("SELECT max(date), max(code_s) FROM sanad1 where salmali=@salmali", Form_voroda.con)
+        da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        If tarikh < dt.Rows(0)(0).ToString Then
+            Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از اسناد قبلی کوچکتر می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        Dim dv As DataView = TryCast(DataGridView2.DataSource, DataView)
+        If dv Is Nothing Then Return False
+        Dim code_s As Integer = Val(dt.Rows(0)(1).ToString) + 1
+        Dim cmd As New SqlClient.SqlCommand("insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+        cmd.Parameters.AddWithValue("@code_s", code_s)
+        cmd.Parameters.AddWithValue("@date", tarikh)
+        cmd.Parameters.AddWithValue("@sharh", "")
+        cmd.Parameters.AddWithValue("@taraz", False)
+        cmd.Parameters.AddWithValue("@sabt", False)
+        cmd.Parameters.AddWithValue("@sabt_gati", False)
+        cmd.ExecuteNonQuery()
+        dv.Table.Rows.Add(code_s, tarikh)
+        For Each r As DataGridViewRow In DataGridView2.Rows
+            If Val(r.Cells(0).Value.ToString) = code_s Then
+                DataGridView2.CurrentCell = r.Cells(0)
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
+    ' F2 on the cheque windows: the same postings as for a chosen voucher, onto a new one.
+    Private Sub ne_sabt_chek_moshtary_vosol_nazdbank()
+        If sanad_jadid() Then sabt_chek_moshtary_vosol_nazdbank()
+    End Sub
+
+    Private Sub ne_sabt_chek_moshtary_bargasht_nazdebank()
+        If sanad_jadid() Then sabt_chek_moshtary_bargasht_nazdebank()
+    End Sub
+
+    Private Sub ne_sabt_chek_moshtary_bargasht_vagozarshode()
+        If sanad_jadid() Then sabt_chek_moshtary_bargasht_vagozarshode()
+    End Sub
+
+    Private Sub ne_sabt_chek_shercat_vodol()
+        If sanad_jadid() Then sabt_chek_shercat_vodol()
+    End Sub
 End Class

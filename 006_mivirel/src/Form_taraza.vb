@@ -190,4 +190,61 @@ Partial Public Class Form_taraza
             TextBox58.Focus()
         End If
     End Sub
+
+    ''' <summary>
+    ''' Resets the filters of both tabs: voucher numbers and dates span the fiscal year's vouchers,
+    ''' account and amount bounds are cleared, and each list shows its first choice.
+    ''' </summary>
+    Private Sub form_show()
+        Try
+            Dim da As New SqlClient.SqlDataAdapter("select min(code_s),max(code_s),min(date),max(date) from sanad1 where salmali=@salmali", Form_voroda.con)
+            da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+            Dim dt As New DataTable
+            da.Fill(dt)
+            TextBox51.Text = dt.Rows(0)(0).ToString
+            TextBox1.Text = dt.Rows(0)(1).ToString
+            TextBox53.Text = Trim(dt.Rows(0)(2).ToString)
+            TextBox2.Text = Trim(dt.Rows(0)(3).ToString)
+            TextBox59.Text = TextBox51.Text
+            TextBox54.Text = TextBox1.Text
+            TextBox60.Text = TextBox53.Text
+            TextBox52.Text = TextBox2.Text
+        Catch ex As Exception
+        End Try
+        For Each t As TextBox In New TextBox() {TextBox49, TextBox4, TextBox61, TextBox46, TextBox58, TextBox56, TextBox65, TextBox63, TextBox66, TextBox67}
+            t.Text = ""
+        Next
+        For Each c As ComboBox In New ComboBox() {ComboBox32, ComboBox29, ComboBox30, ComboBox2, ComboBox1, ComboBox23, ComboBox25, ComboBox24, ComboBox26, ComboBox22}
+            If c.Items.Count > 0 Then c.Text = Trim(c.Items(0).ToString)
+        Next
+        If TabControl1.SelectedTab Is TabItem2 Then
+            Me.ActiveControl = TextBox58
+        Else
+            Me.ActiveControl = TextBox49
+        End If
+    End Sub
+
+    ' The column-count list of the open tab ("چهار" or "دو") picks the four- or two-column balance.
+    Private Function do_sotun() As Boolean
+        If TabControl1.SelectedTab Is TabItem2 Then Return Trim(ComboBox22.Text) = "دو"
+        Return Trim(ComboBox1.Text) = "دو"
+    End Function
+
+    ''' <summary>Lists the trial balance of the open tab with its filters (F9).</summary>
+    Private Sub show_kol()
+        If do_sotun() Then
+            Form_showTaraz2a.ShowDialog()
+        Else
+            Form_showTaraz4a.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>Prints the trial balance of the open tab with its filters (F6).</summary>
+    Private Sub print_k()
+        If do_sotun() Then
+            Form_showTaraz2a.print2()
+        Else
+            Form_showTaraz4a.print4()
+        End If
+    End Sub
 End Class

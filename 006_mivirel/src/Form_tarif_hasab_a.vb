@@ -369,4 +369,96 @@ Partial Public Class Form_tarif_hasab_a
         Me.TextBox9.SelectionStart = Len(TextBox9.Text)
     End Sub
 
+    ' Runs one statement with the general code (@code), the sub code (@code2) and the fiscal year.
+    Private Function hasab_qry(ByVal sql As String, Optional ByVal code2 As String = "", Optional ByVal name As String = "", Optional ByVal sharh As String = "") As DataTable
+        Dim da As New SqlDataAdapter(sql, Form_voroda.con)
+        da.SelectCommand.Parameters.AddWithValue("@code", Val(If(code2 = "", TextBox1.Text, TextBox14.Text)))
+        da.SelectCommand.Parameters.AddWithValue("@code2", Trim(code2))
+        da.SelectCommand.Parameters.AddWithValue("@name", name)
+        da.SelectCommand.Parameters.AddWithValue("@sharh", sharh)
+        da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    ''' <summary>Lists the general accounts of the fiscal year (and the shared ones, id 1) in DataGridView1.</summary>
+    Private Sub db2_show()
+        Dim dv As New DataView(hasab_qry("SELECT * FROM hasab_kol where (salmali=@salmali or id=1)"))
+        dv.Sort = "code"
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dv
+        DataGridView1.Columns(0).DataPropertyName = "code"
+        DataGridView1.Columns(1).DataPropertyName = "name"
+        DataGridView1.Columns(2).DataPropertyName = "sharh"
+        If DataGridView1.DisplayedRowCount(True) > 0 Then
+            DataGridView1.CurrentRow.Selected = False
+        End If
+    End Sub
+
+    ''' <summary>Empties the general-account fields and reloads their list for a new entry.</summary>
+    Private Sub ne1()
+        TextBox1.Clear()
+        TextBox2.Clear()
+        TextBox3.Clear()
+        db2_show()
+        Me.ActiveControl = TextBox1
+    End Sub
+
+    ''' <summary>
+    ''' Saves the general account in TextBox1 (code), TextBox2 (name) and TextBox3 (description):
+    ''' updated when the year holds it, inserted otherwise. The shared accounts (id 1) are fixed.
+    ''' </summary>
+    Private Sub sabt1()
+        If Trim(TextBox1.Text) = "" Or Trim(TextBox2.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا اطلاعات را کامل وارد نماید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Me.ActiveControl = TextBox1
+            Exit Sub
+        End If
+        If hasab_qry("SELECT code FROM hasab_kol where code=@code and id=1").Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حساب کل فوق قابل تغییر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> DialogResult.Yes Then Exit Sub
+        If hasab_qry("SELECT code FROM hasab_kol where code=@code and salmali=@salmali").Rows.Count > 0 Then
+            hasab_qry("update hasab_kol set name=@name,sharh=@sharh where code=@code and salmali=@salmali", "", Trim(TextBox2.Text), Trim(TextBox3.Text))
+        Else
+            hasab_qry("insert into hasab_kol(code,name,sharh,salmali,id) values(@code,@name,@sharh,@salmali,0)", "", Trim(TextBox2.Text), Trim(TextBox3.Text))
+        End If
+        ne1()
+    End Sub
+
+    ''' <summary>Deletes the general account in TextBox1 while no sub-account or voucher line uses it.</summary>
+    Private Sub del1()
+        If Trim(TextBox1.Text) = "" Then Exit Sub
+        If hasab_qry("SELECT code FROM hasab_kol where code=@code and id=1").Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حساب کل فوق قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If hasab_qry("SELECT code1 FROM hasab_moein where code1=@code and salmali=@salmali").Rows.Count > 0 Or hasab_qry("SELECT code FROM sanad2 where code=@code and salmali=@salmali").Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حساب کل فوق استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید حساب کل " & TextBox1.Text & " حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
+            hasab_qry("delete from hasab_kol where code=@code and salmali=@salmali and (id is null or id<>1)")
+            ne1()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the sub-account TextBox14/TextBox11 while no voucher line uses it and it is not one
+    ''' of the default accounts (pish_farz).
+    ''' </summary>
+    Private Sub del2()
+        If Trim(TextBox14.Text) = "" Or Trim(TextBox11.Text) = "" Then Exit Sub
+        Dim code2 As String = Trim(TextBox11.Text)
+        If hasab_qry("SELECT code FROM sanad2 where code=@code and code2=@code2 and salmali=@salmali", code2).Rows.Count > 0 Or hasab_qry("SELECT code1 FROM pish_farz where code1=@code and code2=@code2 and salmali=@salmali", code2).Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "حساب معین فوق استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید حساب معین " & Trim(TextBox14.Text) & code2 & " حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
+            hasab_qry("delete from hasab_moein where code1=@code and code2=@code2 and salmali=@salmali", code2)
+            ne2()
+        End If
+    End Sub
 End Class
