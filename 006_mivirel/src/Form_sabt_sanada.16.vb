@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class Form_sabt_sanada
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Button2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyUp
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -7,7 +7,7 @@ Partial Public Class Form_sabt_sanada
     ''' Fills the grid with unposted vouchers of the current fiscal year, narrowed by cheque date
     ''' when a cheque screen calls it, then moves to the row whose date matches the calling form.
     ''' </summary>
-    Private Sub Form18_e_sanad_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form18_e_sanad_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dgvcs As New Windows.Forms.DataGridViewCellStyle
 
 
@@ -233,7 +233,7 @@ Partial Public Class Form_sabt_sanada
         Me.Focus()
     End Sub
 
-    Private Sub DataGridView2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEnter
         DataGridView2.CurrentRow.Selected = True
     End Sub
 
