@@ -369,7 +369,7 @@ Partial Public Class Form_tarif_hasab_a
 
     End Sub
 
-    Private Sub TextBox18_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox18_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox18.TextChanged
         Dim cmd As New SqlDataAdapter
         Dim ds As New DataSet()
         cmd.SelectCommand = New SqlCommand
@@ -472,7 +472,7 @@ Partial Public Class Form_tarif_hasab_a
 
     End Sub
 
-    Private Sub TextBox18_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox18_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox18.KeyDown
         If e.KeyCode = Keys.Left Then
 
             TextBox18.Clear()
@@ -570,7 +570,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub TextBox20_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox20_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox20.TextChanged
         Dim cmd As New SqlDataAdapter
         Dim ds As New DataSet()
         cmd.SelectCommand = New SqlCommand

@@ -4,7 +4,7 @@ Partial Public Class Form_tarif_hasab_a
 
     Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
 
-    Private Sub TextBox19_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox19_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox19.TextChanged
 
         Dim da As New SqlDataAdapter
         Dim ds As New DataSet
@@ -79,7 +79,7 @@ Partial Public Class Form_tarif_hasab_a
             TextBox18.Focus()
         End If
     End Sub
-    Private Sub TextBox20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox20.KeyDown
         ' Left and Right arrows switch between the two search boxes, clearing the one being left.
         If e.KeyCode = Keys.Left Then
             TextBox20.Clear()
@@ -89,7 +89,7 @@ Partial Public Class Form_tarif_hasab_a
             Me.ActiveControl = DataGridView1
         End If
     End Sub
-    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox19.KeyDown
         If e.KeyCode = Keys.Right Then
             TextBox19.Clear()
             Me.ActiveControl = TextBox20
@@ -108,15 +108,15 @@ Partial Public Class Form_tarif_hasab_a
     ''' <summary>
     ''' Each search box clears its partner on entry, so only one filter holds text at a time.
     ''' </summary>
-    Private Sub TextBox20_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox20_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox20.Enter
         TextBox19.Clear()
     End Sub
 
-    Private Sub TextBox19_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox19_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox19.Enter
         TextBox20.Clear()
     End Sub
 
-    Private Sub TextBox18_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox18_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox18.Enter
         TextBox17.Clear()
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class Form_tarif_hasab_a
 
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         ' Routing depends on the tab's Name string, so renaming TabItem1 sends every action to the
         ' second tab's routines.
         If TabControl1.SelectedTab.Name = "TabItem1" Then
@@ -138,7 +138,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         If TabControl1.SelectedTab.Name = "TabItem1" Then
             ne1()
         Else
@@ -146,7 +146,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         If TabControl1.SelectedTab.Name = "TabItem1" Then
             del1()
         Else
@@ -154,7 +154,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         If TabControl1.SelectedTab.Name = "TabItem1" Then
             print_a()
         Else
@@ -162,7 +162,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs)
+    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
         ' Switching tabs always starts a new blank record on the tab being shown.
         If TabControl1.SelectedTab.Name = "TabItem1" Then
             ne1()
@@ -228,7 +228,7 @@ Partial Public Class Form_tarif_hasab_a
         End Try
     End Sub
 
-    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Try
             ' If the help program cannot be started, the error is ignored.
             Process.Start(Form_voroda.directory & "\help\Page2056.exe")

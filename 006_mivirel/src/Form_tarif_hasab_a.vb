@@ -148,7 +148,7 @@ Partial Public Class Form_tarif_hasab_a
         End If
     End Sub
 
-    Private Sub CheckBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RadioButton1.KeyDown
 
         If e.KeyCode = Keys.Up Then
             TextBox2.Focus()
@@ -460,5 +460,11 @@ Partial Public Class Form_tarif_hasab_a
             hasab_qry("delete from hasab_moein where code1=@code and code2=@code2 and salmali=@salmali", code2)
             ne2()
         End If
+    End Sub
+
+    ' Opens on the general accounts, their list loaded and the card empty.
+    Private Sub Form_tarif_hasab_a_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        pp = 0
+        ne1()
     End Sub
 End Class
