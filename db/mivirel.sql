@@ -740,6 +740,9 @@ CREATE TABLE [dbo].[groh_kala] (
 GO
 
 CREATE TABLE [dbo].[hasab_kol] (
+    [code] numeric(18, 0) NULL,
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
     [code_g] int NULL,
     [code_k] int NULL,
     [code_m] int NULL,
@@ -753,10 +756,7 @@ CREATE TABLE [dbo].[hasab_kol] (
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
     [id] int NULL,
-    [code] numeric(18, 0) NULL,
     [noe_vabaste] int NULL,
     [code_hm] nvarchar(50) NULL,
     [name_m] nvarchar(50) NULL,
@@ -1046,13 +1046,15 @@ CREATE TABLE [dbo].[pardakht1] (
     [chek_shercat] nvarchar(50) NULL,
     [chek_moshtary] nvarchar(50) NULL,
     [sharh] nvarchar(500) NULL,
+    [Sanad] nchar(10) NULL,
     [code_f_kh] nvarchar(50) NULL,
     [code_f_b_fo] nvarchar(50) NULL,
     [sum] nvarchar(50) NULL,
     [sum_ch_sh] nvarchar(50) NULL,
     [sum_ch_mo] nvarchar(50) NULL,
     [falag] char(1) NULL,
-    [Sanad] nchar(10) NULL,
+    [vagh] nvarchar(50) NULL,
+    [sh_fish] nvarchar(50) NULL,
     [code_d] int NULL DEFAULT ((0)),
     [code_a] char(10) NULL,
     [code_gv_daramad] int NULL DEFAULT ((0)),
@@ -1069,9 +1071,7 @@ CREATE TABLE [dbo].[pardakht1] (
     [code_dy] nvarchar(50) NULL,
     [mablag_nagd] int NULL DEFAULT ((0)),
     [code_dar] nvarchar(50) NULL,
-    [code_pay] nvarchar(50) NULL,
-    [vagh] nvarchar(50) NULL,
-    [sh_fish] nvarchar(50) NULL
+    [code_pay] nvarchar(50) NULL
 )
 GO
 

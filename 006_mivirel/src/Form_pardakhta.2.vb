@@ -136,7 +136,7 @@ Partial Public Class Form_pardakhta
             DataGridView2.Rows(0).Cells(0).Selected = False
         End If
         If ds.Tables("factor_forosh2").Rows.Count < 1 Then
-            DataGridView2.DataSource = False
+            DataGridView2.DataSource = Nothing
         End If
         ds = Nothing
 

@@ -42,12 +42,14 @@ Partial Class Form_sabt_sanada
         '
         'Column1
         '
+        Me.Column1.DataPropertyName = "code_s"
         Me.Column1.HeaderText = "شماره سند"
         Me.Column1.Name = "Column1"
         Me.Column1.ReadOnly = True
         '
         'Column2
         '
+        Me.Column2.DataPropertyName = "date"
         Me.Column2.HeaderText = "تاریخ"
         Me.Column2.Name = "Column2"
         Me.Column2.ReadOnly = True

@@ -267,7 +267,7 @@ Partial Public Class Form_sabt_sanada
         cmd.ExecuteNonQuery()
         dv.Table.Rows.Add(code_s, tarikh)
         For Each r As DataGridViewRow In DataGridView2.Rows
-            If Val(r.Cells(0).Value.ToString) = code_s Then
+            If Val(Convert.ToString(r.Cells(0).Value)) = code_s Then
                 DataGridView2.CurrentCell = r.Cells(0)
                 Return True
             End If
