@@ -4311,7 +4311,7 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [mv2] int NULL,
     [mv3] int NULL,
     [IdSanad] int NULL DEFAULT ((0)),
-    [id] nvarchar(50) IDENTITY(1,1) NOT NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0))
@@ -4523,7 +4523,13 @@ CREATE TABLE [dbo].[soratVazyat2] (
     [Entekhab] bit NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0)),
     [code_ssanad] int NULL DEFAULT ((0)),
-    [mab_bes] numeric(18, 0) NULL DEFAULT ((0))
+    [mab_bes] numeric(18, 0) NULL DEFAULT ((0)),
+    [noe_hesab] nvarchar(50) NULL,
+    [darsad] float NULL DEFAULT ((0)),
+    [tozih] nvarchar(500) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
 )
 GO
 
@@ -5383,6 +5389,17 @@ GO
 CREATE TABLE [dbo].[daftar_atabarat] (
     [code_s] smallint NULL,
     [r] smallint NULL,
+    [date_s] nvarchar(10) NULL,
+    [sharh_articl] nvarchar(500) NULL,
+    [bodje] numeric(18, 0) NULL,
+    [amalkard] numeric(18, 0) NULL,
+    [mande] numeric(18, 0) NULL,
+    [darsad] numeric(18, 2) NULL,
+    [code_g] smallint NULL,
+    [code_k] smallint NULL,
+    [code_m] smallint NULL,
+    [code_t] smallint NULL,
+    [code_t2] smallint NULL,
     [sabt_m] bit NULL,
     [salmali] int NULL,
     [code_a] char(10) NULL,
@@ -6173,16 +6190,16 @@ GO
 
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[gofl] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
 CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [gofl],
-       CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[gofl] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_m] = b.[code_zirgroh] AND x.[code_groh] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_groh],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_m] = b.[code_zirgroh] AND x.[code_groh] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
