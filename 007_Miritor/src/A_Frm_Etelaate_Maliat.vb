@@ -69,12 +69,12 @@ Partial Public Class A_Frm_Etelaate_Maliat
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents t2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LDeh As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TDeh As fensaro.TextboxX_chekadAll
+    Friend WithEvents TDeh As fensaro.TextboxX_fensaroAll
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class A_Frm_Shahr
     Inherits System.Windows.Forms.Form
 

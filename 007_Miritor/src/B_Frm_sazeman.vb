@@ -18,7 +18,7 @@ Partial Public Class B_Frm_sazeman
     Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_chekadAll
     Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_chekadAll
     Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_chekadAll
-    Friend WithEvents ComboBox1 As combobox_chekad.combobox_chekad
+    Friend WithEvents ComboBox1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -36,10 +36,10 @@ Partial Public Class B_Frm_sazeman
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TCodeSazman As fensaro.TextboxX_chekadAll
+    Friend WithEvents TCodeSazman As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LDeh As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TDeh As fensaro.TextboxX_chekadAll
+    Friend WithEvents TDeh As fensaro.TextboxX_fensaroAll
 
     ''' <summary>
     ''' This single table lives as long as the form, so anything loaded into it stays until it is

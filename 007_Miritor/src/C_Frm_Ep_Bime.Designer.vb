@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class C_Frm_Ep_Bime
     Inherits System.Windows.Forms.Form
 

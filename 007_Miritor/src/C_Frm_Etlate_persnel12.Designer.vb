@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class C_Frm_Etlate_persnel12
     Inherits System.Windows.Forms.Form
 

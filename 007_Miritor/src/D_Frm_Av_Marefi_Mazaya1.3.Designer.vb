@@ -9,15 +9,15 @@ Partial Class D_Frm_Av_Marefi_Mazaya1
     Friend WithEvents DataGridView4 As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents CheckBoxX4 As CheckBx.CheckBx
-    Friend WithEvents TextBox2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBox3 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX6 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX3 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX9 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX10 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX11 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBox3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX10 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
     Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX

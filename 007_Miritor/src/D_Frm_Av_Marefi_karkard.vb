@@ -25,8 +25,8 @@ Partial Public Class D_Frm_Av_Marefi_karkard
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TextBoxX11 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextBoxX4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBoxX11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
     Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX

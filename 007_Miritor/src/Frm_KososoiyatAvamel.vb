@@ -13,12 +13,12 @@ Partial Public Class Frm_KososoiyatAvamel
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents te2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents te1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents te2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents te1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents c1 As combobox_chekad.combobox_chekad
+    Friend WithEvents c1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
     Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
@@ -30,7 +30,7 @@ Partial Public Class Frm_KososoiyatAvamel
     Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents EditToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tn As fensaro.TextboxX_chekadAll
+    Friend WithEvents tn As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
     Friend WithEvents DataGridView1 As Janus.Windows.GridEX.GridEX
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip

@@ -31,18 +31,18 @@ Partial Public Class G_Frm_M_ListMaliyat
     Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents c1 As combobox_chekad.combobox_chekad
+    Friend WithEvents c1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TextBox5 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextBox5 As fensaro.TextboxX_fensaroAll
     Friend WithEvents CheckBox4 As CheckBx.CheckBx
     Friend WithEvents LDeh As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TDeh As fensaro.TextboxX_chekadAll
+    Friend WithEvents TDeh As fensaro.TextboxX_fensaroAll
     Friend WithEvents ChAll As System.Windows.Forms.CheckBox
     Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class G_Frm_M_gozaresh_Hogog3
     Inherits System.Windows.Forms.Form
 

@@ -4,20 +4,20 @@ Partial Class M_Frm_As_Pardakht_alalhasab
     Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
     Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents t5 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ButtonX5 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t3 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents c1 As combobox_chekad.combobox_chekad
+    Friend WithEvents c1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t6 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t6 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t7 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t7 As fensaro.TextboxX_fensaroAll
     Friend WithEvents BindingNavigator3 As System.Windows.Forms.BindingNavigator
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
@@ -28,30 +28,30 @@ Partial Class M_Frm_As_Pardakht_alalhasab
     Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t1 As fensaro.TextboxX_fensaroAll
     Friend WithEvents ButtonX6 As DevComponents.DotNetBar.ButtonX
     Friend WithEvents GroupPanel3 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents t13 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t9 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t13 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t9 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t15 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t14 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t15 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t14 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t12 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t12 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t11 As fensaro.TextboxX_chekadAll
-    Friend WithEvents t10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents t10 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents t8 As fensaro.TextboxX_chekadAll
+    Friend WithEvents t8 As fensaro.TextboxX_fensaroAll
     Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents c2 As combobox_chekad.combobox_chekad
+    Friend WithEvents c2 As combobox_fensaro.combobox_fensaro
     Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
 End Class
