@@ -27,6 +27,48 @@ CREATE TABLE [dbo].[anbar] (
 )
 GO
 
+-- Stock-count list of goods (Form_anbargardani with namedatabase = 'anbargardanik'), lines as in mojode_aval_dore.
+CREATE TABLE [dbo].[anbargardanik] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [code_a] char(10) NULL,
+    [r] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_k] int NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [code_k_g] int NULL DEFAULT ((0)),
+    [code_k_k] int NULL DEFAULT ((0)),
+    [vahad] nvarchar(50) NULL,
+    [name_a] nvarchar(200) NULL,
+    [tadad] float NULL DEFAULT ((0)),
+    [mablag_v] nvarchar(50) NULL,
+    [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0))
+)
+GO
+
+-- Stock-count list of assets (Form_anbargardani with namedatabase = 'anbargardania'), lines as in mojode_aval_dore.
+CREATE TABLE [dbo].[anbargardania] (
+    [salmali] int NULL,
+    [code] numeric(18, 0) NULL,
+    [Date] char(10) NULL,
+    [code_a] char(10) NULL,
+    [r] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [code_k] int NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [code_k_g] int NULL DEFAULT ((0)),
+    [code_k_k] int NULL DEFAULT ((0)),
+    [vahad] nvarchar(50) NULL,
+    [name_a] nvarchar(200) NULL,
+    [tadad] float NULL DEFAULT ((0)),
+    [mablag_v] nvarchar(50) NULL,
+    [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[bank] (
     [name_b] nvarchar(200) NULL,
     [code_b] char(10) NULL,

@@ -1,5 +1,5 @@
 Partial Class Form_bastan_hasab_a
     ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
-    Friend WithEvents dtab6 As New DataGridView
+    Dim dtab6 As DataTable
     Public s As String = ""
 End Class

@@ -27,8 +27,8 @@ Partial Public Class Form_entegal_amval
             b_ad.SelectCommand.Parameters.AddWithValue("@name", RTrim(Mid(namesalmali, 11, Len(namesalmali))))
             b_ad.SelectCommand.CommandType = CommandType.Text
             b_ad.Fill(b_ds, "sal_mali1")
-            d = DateDiff(DateInterval.Day, ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(2).ToString))
-            d1 = DateDiff(DateInterval.Day, ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(3).ToString))
+            d = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(2).ToString)))
+            d1 = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(3).ToString)))
 
             ' These are plain string comparisons of the typed dates and the fiscal-year bounds.
             ' They give chronological order only when every date has the same zero-padded width.
