@@ -754,7 +754,7 @@ Public Class Form_entakhab_hasab_a
         If TextBox2.Text <> "" Then
             ' Single quotes are doubled and N marks the pattern as Unicode. The " and " is added
             ' after toPersianSQL, outside the fragment it converts.
-            s2 = toPersianSQL("  ( hasab_moein.name2 like N'%" & Replace(Trim(TextBox2.Text), "'", "''") & "%' ) ") & " and "
+            s2 = ClsFunction.toPersianSQL("  ( hasab_moein.name2 like N'%" & Replace(Trim(TextBox2.Text), "'", "''") & "%' ) ") & " and "
         Else
             s2 = ""
         End If
