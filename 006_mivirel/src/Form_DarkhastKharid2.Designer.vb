@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_DarkhastKharid2
     Inherits System.Windows.Forms.Form
 
@@ -84,8 +85,8 @@ Partial Class Form_DarkhastKharid2
         Me.Label9 = New System.Windows.Forms.Label
         Me.ButtonX1 = New DevComponents.DotNetBar.ButtonX
         Me.ButtonX3 = New DevComponents.DotNetBar.ButtonX
-        Me.t6 = New fensaro.TextboxX_fensaroAll
-        Me.t4 = New fensaro.TextboxX_fensaroAll
+        Me.t6 = New fensaro.TextboxX_chekadAll
+        Me.t4 = New fensaro.TextboxX_chekadAll
         Me.t5 = New fensaro.TextboxX_fensaroAll
         Me.t3 = New fensaro.TextboxX_fensaroAll
         Me.Label4 = New System.Windows.Forms.Label

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_chek_aval_dore_moshtary_a
     Inherits System.Windows.Forms.Form
 

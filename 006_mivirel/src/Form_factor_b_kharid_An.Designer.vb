@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_factor_b_kharid_A
     Inherits System.Windows.Forms.Form
 

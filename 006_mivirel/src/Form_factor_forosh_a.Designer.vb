@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_factor_forosh_a
     Inherits System.Windows.Forms.Form
 
