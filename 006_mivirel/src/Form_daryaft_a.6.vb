@@ -94,4 +94,41 @@ Partial Public Class Form_daryaft_a
         TextBox22.Clear()
         ne1()
     End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        sabt_a()
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        b_sabt()
+    End Sub
+
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        del()
+    End Sub
+
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
+        Form_tarif_hasab_a.ShowDialog()
+    End Sub
+
+    ''' <summary>The previous (ToolStripButton6) and next (ToolStripButton8) receipt, under the rule the first/last buttons keep.</summary>
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, ToolStripButton8.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If Trim(TextBox10.Text) = "" And Trim(TextBox1.Text) <> "" And Trim(TextBox4.Text) <> "" Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim cmd As SqlCommand
+        If sender Is ToolStripButton6 Then
+            cmd = cmd_d("SELECT max(code_d) FROM daryaft1 where code_d<@from and salmali=@salmali")
+            cmd.Parameters.AddWithValue("@from", If(Trim(TextBox1.Text) = "", max_code(), CInt(Val(TextBox1.Text))))
+        Else
+            cmd = cmd_d("SELECT min(code_d) FROM daryaft1 where code_d>@code_d and salmali=@salmali")
+        End If
+        Dim v As Object = cmd.ExecuteScalar()
+        If v IsNot Nothing AndAlso Not IsDBNull(v) Then TextBox1.Text = v.ToString
+    End Sub
 End Class
