@@ -86,4 +86,67 @@ Partial Public Class Form_entegal_amval
         Form_gozaresh.CrystalReportViewer1.ReportSource = report
         Form_gozaresh.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Enter on the description starts the transfer: once the date passes data(), the header is
+    ''' written when the number is new (insert; TextBox1_TextChanged then opens it), the first line
+    ''' is added to an empty transfer (insert1) and the header is saved.
+    ''' </summary>
+    Private Sub TextBox11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox11.KeyDown
+        If e.KeyCode = Keys.Up Then
+            Me.ActiveControl = TextBox8
+            Exit Sub
+        End If
+        If e.KeyCode <> Keys.Enter And e.KeyCode <> Keys.Down Then Exit Sub
+        If Val(TextBox10.Text) <> 0 Then Exit Sub
+        If Trim(TextBox3.Text) = "" Or Trim(TextBox7.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا اطلاعات را کامل وارد کنید ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If data() = False Then Exit Sub
+        If Trim(TextBox1.Text) = "" OrElse Val(cmd_id("SELECT count(*) FROM entagal_amval1 where " & shartsalmalideh & " Id=@Id").ExecuteScalar() & "") = 0 Then
+            insert()
+        End If
+        If Not held() Then Exit Sub
+        sabt1()
+        If DataGridView1.Rows.Count < 1 Then
+            insert1()
+        Else
+            Me.ActiveControl = DataGridView1
+        End If
+    End Sub
+
+    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابToolStripMenuItem.Click
+        Form_tarif_hasab_a.ShowDialog()
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        sabt()
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        b_sabt()
+    End Sub
+
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        del()
+    End Sub
+
+    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
+        print()
+    End Sub
+
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>The first (ToolStripButton7) and last (ToolStripButton5) transfer, under the rule previous/next keep.</summary>
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click, ToolStripButton5.Click
+        If Val(TextBox10.Text) = 0 And Trim(TextBox1.Text) <> "" And DataGridView1.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim v As Object = New SqlCommand("SELECT " & If(sender Is ToolStripButton7, "min", "max") & "(Id) FROM entagal_amval1 where " & shartsalmalideh & " 1=1", Form_voroda.con).ExecuteScalar()
+        If v IsNot Nothing AndAlso Not IsDBNull(v) Then TextBox1.Text = v.ToString
+    End Sub
 End Class
