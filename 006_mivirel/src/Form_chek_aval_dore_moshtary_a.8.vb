@@ -9,7 +9,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
     ''' Function keys F4, F8, F5 and F6 act only on the selected tab. Dispatch compares the tab's
     ''' Name with "TabItem1" to "TabItem3", so renaming a tab item silently turns its keys off.
     ''' </summary>
-    Private Sub key_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp, BindingNavigator1.KeyUp, Button10.KeyUp, TabControl1.KeyUp
+    Private Sub key_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp, BindingNavigator1.KeyUp, Button10.KeyUp, TabControl1.KeyUp, TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, TextBox4.KeyUp, TextBox5.KeyUp, TextBox10.KeyUp, TextBox11.KeyUp, TextBox12.KeyUp
         If e.KeyCode = Keys.F4 Then
 
             If TabControl1.SelectedTab.Name = "TabItem1" Then

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
 
-' The purchase invoice's unregister (bargasht_sabt), delete (del), print, previous/next (max/min)
-' and stock display (check_tadad) on factor_kharid1/factor_kharid2, after its twin the sales
-' invoice (Form_factor_forosh_a). TextBox9 holds the invoice's voucher (sh_sanad); TextBox22 the
-' number this form holds open.
+' The purchase invoice's unregister (bargasht_sabt), delete (del), print, previous/next (max/min),
+' stock display (check_tadad), function keys and button hints on factor_kharid1/factor_kharid2,
+' after its twin the sales invoice (Form_factor_forosh_a). TextBox9 holds the invoice's voucher
+' (sh_sanad); TextBox22 the number this form holds open.
 Partial Public Class Form_factor_kharid_a
 
     Private Function held() As Boolean
@@ -136,4 +136,22 @@ Partial Public Class Form_factor_kharid_a
             Return False
         End Try
     End Function
+
+    ''' <summary>The function keys on the toolbar and buttons, as in the grid: F4 register, F5 delete, F2 new, F8 unregister, F6 print.</summary>
+    Private Sub BindingNavigator1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyUp, Button7.KeyUp, ButtonX1.KeyUp, ButtonX3.KeyUp
+        If e.KeyCode = Keys.F4 Then sabt_a()
+        If e.KeyCode = Keys.F5 Then del()
+        If e.KeyCode = Keys.F2 Then ne1()
+        If e.KeyCode = Keys.F8 Then bargasht_sabt()
+        If e.KeyCode = Keys.F6 Then print()
+    End Sub
+
+    ''' <summary>The hints of the voucher (ButtonX1, TextBox14) and account (ButtonX3, TextBox13) buttons while the mouse is over them.</summary>
+    Private Sub ButtonX1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX1.MouseEnter, ButtonX3.MouseEnter
+        If sender Is ButtonX1 Then TextBox14.Visible = True Else TextBox13.Visible = True
+    End Sub
+
+    Private Sub ButtonX1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonX1.MouseLeave, ButtonX3.MouseLeave
+        If sender Is ButtonX1 Then TextBox14.Visible = False Else TextBox13.Visible = False
+    End Sub
 End Class
