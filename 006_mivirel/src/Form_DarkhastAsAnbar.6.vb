@@ -79,7 +79,8 @@ Partial Public Class Form_DarkhastAsAnbar
 
     ''' <summary>
     ''' Opens request TextBox1 of warehouse TextBox7 when it exists: header fields, registration
-    ''' state and lines; TextBox22 then holds the number this form has open.
+    ''' state and lines; else the number stands for a new request. TextBox22 then holds the number
+    ''' this form has open.
     ''' </summary>
     Private Sub insertaval()
         Dim da As New SqlDataAdapter(New SqlCommand("SELECT * FROM DarkastAnbar1 where code_a=@code_a and code_g=@code_g and salmali=@salmali", Form_voroda.con))
@@ -92,7 +93,13 @@ Partial Public Class Form_DarkhastAsAnbar
         Catch ex As Exception
             Exit Sub
         End Try
-        If dt.Rows.Count = 0 Then Exit Sub
+        If dt.Rows.Count = 0 Then
+            ' A number not written yet is a new request under that number: insert1 writes it.
+            TextBox22.Text = Trim(TextBox1.Text)
+            TextBox10.Text = ""
+            DataGridView1.DataSource = Nothing
+            Exit Sub
+        End If
         Dim row As DataRow = dt.Rows(0)
         TextBox22.Text = Trim(TextBox1.Text)
         TextBox2.Text = Trim(row("date").ToString)
