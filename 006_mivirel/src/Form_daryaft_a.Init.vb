@@ -1,9 +1,9 @@
 ' The controls of Form_daryaft_a, whose designer code is missing: each control the code declares,
 ' created and placed plainly (header fields in rows, the cheque grid below, the tool bar on top).
-' The grid has the seven columns the code reads by position: row, amount, cheque number, due date,
-' account number, bank and cheque code. TextBox10 (registered flag), TextBox22 (the number this
-' form holds open) and TextBox19 are state; TextBox14, TextBox17 and TextBox18 are the hints the
-' buttons show while the mouse is over them.
+' The grid has the seven columns the code reads by position (row, amount, cheque number, due date,
+' account number, bank and cheque code), bound to the daryaft2 columns db_show names. TextBox10
+' (registered flag), TextBox22 (the number this form holds open) and TextBox19 are state;
+' TextBox14, TextBox17 and TextBox18 are the hints the buttons show while the mouse is over them.
 Partial Class Form_daryaft_a
     Private components As System.ComponentModel.IContainer
 
@@ -69,9 +69,12 @@ Partial Class Form_daryaft_a
         Me.ToolStripMenuItem2.Text = "حذف سطر"
         menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2})
         Dim headers As String() = {"ردیف", "مبلغ چک", "شماره چک", "تاریخ چک", "شماره حساب", "نام بانک", "code_chek"}
+        Dim fields As String() = {"r", "mab_chek", "sh_chek", "date_chek", "sh_jari", "name_bank", "code_chek"}
+        Me.DataGridView1.AutoGenerateColumns = False
         For i As Integer = 0 To headers.Length - 1
             Dim column As New System.Windows.Forms.DataGridViewTextBoxColumn
             column.HeaderText = headers(i)
+            column.DataPropertyName = fields(i)
             column.Name = "Column" & (i + 1)
             column.Visible = i < 6
             column.ReadOnly = (i = 0)
@@ -115,13 +118,13 @@ Partial Class Form_daryaft_a
         Dim header As New System.Windows.Forms.FlowLayoutPanel
         header.Dock = System.Windows.Forms.DockStyle.Fill
         header.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-        Dim fields As System.Windows.Forms.TextBox() = {Me.TextBox1, Me.TextBox2, Me.TextBox9, Me.TextBox7, Me.TextBox6, Me.TextBox11, Me.TextBox8, Me.TextBox3, Me.TextBox12, Me.TextBox21, Me.TextBox13}
+        Dim boxes As System.Windows.Forms.TextBox() = {Me.TextBox1, Me.TextBox2, Me.TextBox9, Me.TextBox7, Me.TextBox6, Me.TextBox11, Me.TextBox8, Me.TextBox3, Me.TextBox12, Me.TextBox21, Me.TextBox13}
         Dim names As String() = {"TextBox1", "TextBox2", "TextBox9", "TextBox7", "TextBox6", "TextBox11", "TextBox8", "TextBox3", "TextBox12", "TextBox21", "TextBox13"}
         Dim captions As String() = {"شماره :", "تاریخ :", "پرداخت کننده :", "", "", "دریافت کننده :", "", "", "مبلغ نقد :", "شماره فیش :", "شرح :"}
-        For i As Integer = 0 To fields.Length - 1
+        For i As Integer = 0 To boxes.Length - 1
             If captions(i) <> "" Then header.Controls.Add(New System.Windows.Forms.Label With {.Text = captions(i), .AutoSize = True})
-            fields(i).Name = names(i)
-            header.Controls.Add(fields(i))
+            boxes(i).Name = names(i)
+            header.Controls.Add(boxes(i))
         Next
         Me.TextBox6.ReadOnly = True
         Me.TextBox3.ReadOnly = True
