@@ -474,7 +474,7 @@ CREATE TABLE [dbo].[entagal_amval1] (
     [CodeKMagsad] nvarchar(50) NULL,
     [CodeMMagsad] nvarchar(50) NULL,
     [sharh] nvarchar(500) NULL,
-    [falag] char(1) NULL,
+    [falag] char(1) NULL DEFAULT ('0'),
     [Sabt] bit NULL DEFAULT ((0)),
     CONSTRAINT [PK_entagal_amval1] PRIMARY KEY ([salmali], [id])
 )
