@@ -97,11 +97,11 @@ Partial Public Class Form_factor_b_forosh_a
         da.Fill(dt)
         DataGridView1.DataSource = Nothing
         DataGridView1.AutoGenerateColumns = False
-        DataGridView1.DataSource = dt
         Dim names As String() = {"r", "code_f", "code_k", "name_k", "code_a", "name_a", "vahad", "tadad", "mablag_v", "mablag_k", "code_k_g", "code_k_k"}
         For i As Integer = 0 To Math.Min(names.Length, DataGridView1.Columns.Count) - 1
             DataGridView1.Columns(i).DataPropertyName = names(i)
         Next
+        DataGridView1.DataSource = dt
         If DataGridView1.Rows.Count > 0 Then DataGridView1.Rows(0).Cells(0).Selected = False
         Dim tadad As Double = 0, mablag As Double = 0
         For Each row As DataRow In dt.Rows
