@@ -6,7 +6,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
     Private Sub print()
         ' This organisation name always takes its own print path, before any registration check.
         If set_data.name_shercat = "سازمان نمونه" Then
-            printPelrotra()
+            printOsko()
             Exit Sub
         End If
         Try

@@ -11,7 +11,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
 #Region "چاپ"
     Private Sub print()
         If Fensaro.Set_data.name_shercat = "شهرداری اسکو" Then
-            printPelrotra()
+            printOsko()
             Exit Sub
         End If
 
@@ -49,7 +49,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
 
 
         End If
-        Dim my As New havale_a_r_amval
+        Dim rpt As New havale_a_r_amval
         Dim namemonajem As String = "", sematmonajem As String = "", sematnazer As String = "", namenazer As String = "", sematanbardar As String = "", nameanbardar As String = "", nameShahr As String = ""
         Dim tb As New DataTable
 
@@ -80,17 +80,17 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
 
 
-        my.SetParameterValue("samat1", sematanbardar)
-        my.SetParameterValue("name1", nameanbardar)
-        my.SetParameterValue("samat2", sematnazer)
-        my.SetParameterValue("name2", namenazer)
-        my.SetParameterValue("samat3", sematmonajem)
-        my.SetParameterValue("name3", namemonajem)
+        rpt.SetParameterValue("samat1", sematanbardar)
+        rpt.SetParameterValue("name1", nameanbardar)
+        rpt.SetParameterValue("samat2", sematnazer)
+        rpt.SetParameterValue("name2", namenazer)
+        rpt.SetParameterValue("samat3", sematmonajem)
+        rpt.SetParameterValue("name3", namemonajem)
 
-        my.SetParameterValue("TadadAshar", TadadAshar)
-        my.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
-        my.SetParameterValue("name4", nameShahr)
-        rep_set.seting(my, "", "", "", "")
+        rpt.SetParameterValue("TadadAshar", TadadAshar)
+        rpt.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
+        rpt.SetParameterValue("name4", nameShahr)
+        rep_set.seting(rpt, "", "", "", "")
         Dim Where As String = ""
 
         Dim list As New DataTable
@@ -110,11 +110,11 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             Where = " and (" & Where & " )"
         End If
         If TextBox1.Text <> "" Then
-            my.RecordSelectionFormula = "{havale_a.noe}='b'  and {havale_a.code_h}=" & Val(TextBox1.Text) & " and {havale_a.code_a}=" & Val(TextBox7.Text) & Where
+            rpt.RecordSelectionFormula = "{havale_a.noe}='b'  and {havale_a.code_h}=" & Val(TextBox1.Text) & " and {havale_a.code_a}=" & Val(TextBox7.Text) & Where
 
 
         End If
-        Form_gozaresh.CrystalReportViewer1.ReportSource = my
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
 
         Form_gozaresh.ShowDialog()
 

@@ -10,7 +10,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         ' For this one customer the separate layout is printed and nothing below runs, including
         ' the saved-voucher check.
         If Fensaro.set_data.name_shercat = "شهرداری اسکو" Then
-            printPelrotra2()
+            printOsko2()
             Exit Sub
 
         End If

@@ -11,12 +11,12 @@ Partial Public Class Form_gozarsh_amval
         ' routine takes over and none of the filters below are built.
         If NoeMali = 3 Then
 
-            printsd()
+            prints()
             Exit Sub
 
         End If
         If NoeMali <> 1 And InStr(name_shercat, "شهرداری") < 1 Then
-            prints1()
+            prints()
             Exit Sub
         End If
         ' The presence test is on t28 but the value comes from t27 through Val, so non-numeric
