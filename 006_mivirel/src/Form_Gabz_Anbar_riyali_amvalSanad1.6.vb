@@ -107,7 +107,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         End Try
 
 
-        If test_bastan_salmali(Val(Form_main.TextBox5.Text)) = False Then
+        If ClsFunction.test_bastan_salmali(Val(Form_main.TextBox5.Text)) = False Then
 
 
 
