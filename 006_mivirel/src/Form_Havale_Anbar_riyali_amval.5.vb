@@ -165,7 +165,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
     End Sub
 
-    Private Sub Form_Havale_Anbar_riyali_amval_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Havale_Anbar_riyali_amval_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dt1 As New DataTable
         dt1 = objDbfunctions.FunQry("SELECT havale_amval FROM vorod where code ='" & Val(Fensaro.set_data.IdKarbar) & "' ", ClsFunction.DataType.DataTable)
         ' Expects a vorod row for the current user. If havale_amval is false, the form is
