@@ -6,7 +6,7 @@ Imports CrystalDecisions.ReportSource
 Partial Public Class Form_Havale_Anbar_riyali_amval
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         ' For this one customer the separate layout is printed and nothing below runs, including
         ' the saved-voucher check.
         If Fensaro.set_data.name_shercat = "شهرداری اسکو" Then
@@ -126,7 +126,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Form_gozaresh.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         ' An empty or "-1" value means the voucher has not been saved.
         If Trim(TextBox9.Text) = "" Or Trim(TextBox9.Text) = "-1" Then
             Pmsgbox.ShowMessage(1, "فرم فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
