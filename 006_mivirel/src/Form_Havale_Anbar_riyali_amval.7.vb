@@ -88,8 +88,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         cmd.ExecuteNonQuery()
     End Sub
 
-    ''' <summary>Saves the current grid line of the open, unregistered issue (matched by its r).</summary>
-    Private Sub sabt2()
+    ''' <summary>Saves the current grid line of the open, unregistered issue (matched by its r); the asset
+    ''' picker (Form_entakhab_amval1) calls it after filling a line.</summary>
+    Public Sub sabt2()
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Or Val(TextBox9.Text) <> 0 Then Exit Sub
         If DataGridView1.CurrentRow Is Nothing OrElse DataGridView1.DisplayedColumnCount(True) < 1 Then Exit Sub
         Dim row As DataGridViewRow = DataGridView1.CurrentRow
