@@ -13,6 +13,7 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
+            Global.fensaro.GridBinding.Install()
             Me.MainForm = Global.SelbeTo.Frm_vorod
         End Sub
 

@@ -11,6 +11,7 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
+            Global.fensaro.GridBinding.Install()
             Me.MainForm = Global.mivirel.Form_voroda
         End Sub
 
