@@ -10,8 +10,8 @@ Public Class StartTests
         For Each c In {set_data.con, set_data.con_Sys}
             If c.State <> ConnectionState.Closed Then c.Close()
         Next
-        set_data.con.ConnectionString = "server=127.0.0.1; database=CalriRoRAD ;user id =fensaro ; password= "
-        set_data.con_Sys.ConnectionString = "server=127.0.0.1; database=CalriRoRADSys ;user id =fensaro ; password= "
+        set_data.con.ConnectionString = "server=" & Jobs.Server() & "; database=CalriRoRAD ;user id =fensaro ; password= "
+        set_data.con_Sys.ConnectionString = "server=" & Jobs.Server() & "; database=CalriRoRADSys ;user id =fensaro ; password= "
         set_data.con.Open()
         set_data.con_Sys.Open()
     End Sub
@@ -56,7 +56,7 @@ Public Class StartTests
         ' What Fensaro leaves in network mode: setting.ini naming the server, NoeShabake = 1.
         Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        File.WriteAllLines(Path.Combine(dir, "setting.ini"), {"127.0.0.1", "Fensaro_Sys", "1"})
+        File.WriteAllLines(Path.Combine(dir, "setting.ini"), {Jobs.Server(), "Fensaro_Sys", "1"})
         Environment.CurrentDirectory = dir
         Fensaro.set_data.NoeShabake = 1
         ' A company the consolidated reports belong to.
