@@ -1330,12 +1330,14 @@ GO
 CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
 GO
 
--- Voucher lines with their header (SelbeTo's consolidated reports).
+-- Voucher lines with their header (SelbeTo's consolidated reports), with the report scope
+-- (dehyariShow.Id) each council's lines belong to: the reports filter on it (sanad.Id = IdDeh).
 CREATE VIEW [dbo].[sanad] AS
-SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, s1.id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
+SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, d.Id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
        s1.ekhtalaf, s1.code_sal, s2.code_mh, s2.code_h_m, s2.name_h_m, s2.sh_atf, s2.noe_atf, s2.shomare, s2.chek, s2.sh_fish, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
        s2.code_t2, s2.code_goroh, s2.code_zirgoroh, s2.sharh_articl, s2.mab_bad, s2.mab_bas, s1.code_a, s1.code_sh, s1.code_b, s1.code_da, s1.code_dy
 FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND s2.code_s = s1.code_s AND s2.code_a = s1.code_a AND s2.code_sh = s1.code_sh AND s2.code_b = s1.code_b AND s2.code_da = s1.code_da AND s2.code_dy = s1.code_dy
+     LEFT OUTER JOIN dbo.dehyariShow AS d ON d.code_a = s1.code_a AND d.code_sh = s1.code_sh AND d.code_b = s1.code_b AND d.code_da = s1.code_da AND d.code_dy = s1.code_dy
 GO
 
 -- Revenue budget lines of the villages in scope with the account names (tafrig_bodje_9, reports).

@@ -101,6 +101,13 @@ Friend Module Jobs
              c(0), c(1), c(2), c(3), If(dy, c(4)), year, g, k, m, t, t2, name)
     End Sub
 
+    ''' <summary>A revenue budget line of the test council: approved, amended-approved amounts and current share (%).</summary>
+    Friend Sub RevenueBudget(ByVal year As Integer, ByVal g As Integer, ByVal k As Integer, ByVal m As Integer, ByVal t As Integer, ByVal t2 As Integer, ByVal approved As Decimal, ByVal amended As Decimal, ByVal share As Double)
+        Dim c = Codes
+        Exec(set_data.con, "insert into budje_pishnahadi_daramad (salmali, code_g, code_k, code_m, code_t, code_t2, mab_boje_p, mab_boje_m, sahm_jari_m, mab_boje_motamem, sahm_jarie_motamem, mab_boje_motamem_p, code_a, code_sh, code_b, code_da, code_dy) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p6, @p8, @p7, @p8, @p7, @p9, @p10, @p11, @p12, @p13)",
+             year, g, k, m, t, t2, approved, amended, share, c(0), c(1), c(2), c(3), c(4))
+    End Sub
+
     ''' <summary>Removes what the tests seeded (all rows of the test council and the test scope).</summary>
     Friend Sub Clean()
         Dim dy = Codes(4)

@@ -38,4 +38,25 @@ Public Class JobsTests
         Assert.Equal(380D, CDec(row("Mab")))
         Assert.Equal("1402/06/31", s.Param("date_s_max"))
     End Sub
+
+    <Fact>
+    Public Sub MonthlyStatisticsSetEachCouncilsRevenueAgainstItsBudget()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 1500, 2000, 60)
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 700)
+        Jobs.Voucher(1402, 2, "1402/02/11", 6, 1, 1, 1, 1, 100, 0)
+        Dim f = Jobs.ReportsWindow(5)
+        ' As the account picker leaves it: the revenue head 6/1.
+        f.code_ga = 6 : f.code_ka = 1
+        Jobs.Field(Of Control)(f, "TextboxX_chekadAll3").Text = "601"
+        Jobs.Field(Of Control)(f, "TextboxX_chekadAll4").Text = "درآمد آزمون"
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of amare_daramad_va_hazineye_mahanehDeh)(s.Report)
+        Dim row = s.Tables.Single().Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("t-dy", row("code_dy").ToString())
+        Assert.Equal(2000D, CDec(row("bodje")))
+        Assert.Equal(600D, CDec(row("mab")))
+    End Sub
 End Class
