@@ -1317,17 +1317,17 @@ SELECT c.Salmali AS salmali, c.CodeG AS code_g, c.CodeK AS code_k, c.CodeM AS co
 FROM dbo.Coding AS c WHERE c.CodeK > 0
 GO
 
--- Coding by level: kol, moein, tafsili and tafsili2 rows with the name under the level's name.
-CREATE VIEW [dbo].[Coding_kol] AS SELECT c.*, c.Name AS name_k FROM dbo.Coding AS c WHERE c.CodeK > 0 AND c.CodeM = 0
+-- Coding by level: kol, moein, tafsili and tafsili2 rows with the name and code under the level's names.
+CREATE VIEW [dbo].[Coding_kol] AS SELECT c.*, c.Name AS name_k, c.CodeH AS code_hk FROM dbo.Coding AS c WHERE c.CodeK > 0 AND c.CodeM = 0
 GO
 
-CREATE VIEW [dbo].[Coding_moein] AS SELECT c.*, c.Name AS name_m FROM dbo.Coding AS c WHERE c.CodeM > 0 AND c.CodeT1 = 0
+CREATE VIEW [dbo].[Coding_moein] AS SELECT c.*, c.Name AS name_m, c.CodeH AS code_hm FROM dbo.Coding AS c WHERE c.CodeM > 0 AND c.CodeT1 = 0
 GO
 
-CREATE VIEW [dbo].[Codein_t1] AS SELECT c.*, c.Name AS name_t FROM dbo.Coding AS c WHERE c.CodeT1 > 0 AND c.CodeT2 = 0
+CREATE VIEW [dbo].[Codein_t1] AS SELECT c.*, c.Name AS name_t, c.CodeH AS code_ht FROM dbo.Coding AS c WHERE c.CodeT1 > 0 AND c.CodeT2 = 0
 GO
 
-CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
+CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2, c.CodeH AS code_h_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
 GO
 
 -- Voucher lines with their header (SelbeTo's consolidated reports), with the report scope

@@ -59,4 +59,43 @@ Public Class JobsTests
         Assert.Equal(2000D, CDec(row("bodje")))
         Assert.Equal(600D, CDec(row("mab")))
     End Sub
+
+    <Fact>
+    Public Sub FinancialPerformanceListsTwelveMonthsOfEachCouncil()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        ' The common chart (council '00') names the revenue and current-expense accounts.
+        Jobs.Account(1402, 6, 1, 1, 1, 1, "درآمد آزمون", "00")
+        Jobs.Account(1402, 7, 1, 1, 1, 1, "هزینه آزمون", "00")
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 700)
+        Jobs.Voucher(1402, 2, "1402/03/05", 7, 1, 1, 1, 1, 300, 0)
+        Dim f = Jobs.ReportsWindow(6)
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of amalkardmahRp)(s.Report)
+        Dim rows = s.Tables.Single().Rows.Cast(Of DataRow)().Where(Function(r) r("code_dy").ToString() = "t-dy").ToList()
+        Assert.Equal(12, rows.Count)
+        Assert.Equal(700.0, CDbl(rows.Single(Function(r) CInt(r("r")) = 2)("daramad")))
+        Assert.Equal(300.0, CDbl(rows.Single(Function(r) CInt(r("r")) = 3)("hazineedari")))
+        Assert.Equal(0.0, rows.Where(Function(r) CInt(r("r")) > 3).Sum(Function(r) CDbl(r("daramad")) + CDbl(r("hazineedari"))))
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidatedTrialBalanceTotalsEachAccountOfTheCouncils()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        Jobs.Account(1402, 1, 12, 0, 0, 0, "بانک")
+        Jobs.Account(1402, 1, 12, 3, 0, 0, "بانک ملی")
+        Jobs.Voucher(1402, 1, "1402/02/10", 1, 12, 3, 0, 0, 500, 0)
+        Jobs.Voucher(1402, 2, "1402/03/01", 1, 12, 3, 0, 0, 0, 120)
+        Dim f = Jobs.ReportsWindow(2)
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of taraz_4_jam)(s.Report)
+        Dim rows = s.Tables.Single().Rows.Cast(Of DataRow)().Where(Function(r) CInt(r("code_g")) = 1 AndAlso CInt(r("code_k")) = 12).ToList()
+        Dim kol = rows.Single(Function(r) r("noe").ToString() = "4")
+        Assert.Equal("بانک", kol("name_k").ToString())
+        Assert.Equal({500D, 120D, 380D}, {CDec(kol("mab_bad")), CDec(kol("mab_bas")), CDec(kol("mande"))})
+        Assert.Equal("بانک ملی", rows.Single(Function(r) r("noe").ToString() = "3")("name_k").ToString())
+    End Sub
 End Class
