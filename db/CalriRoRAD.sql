@@ -1409,7 +1409,7 @@ FROM dbo.budje_pishnahadi_daramad_show AS b
      LEFT OUTER JOIN dbo.sanad_jam(@date, @Id) AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k
         AND s.code_m = b.code_m AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh
         AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
-WHERE b.salmali = @sal AND b.code_g = 7 AND b.Id = @Id
+WHERE b.salmali = @sal AND b.code_g = 6 AND b.Id = @Id
 GROUP BY b.code_g, b.code_k, b.code_m, b.name_m, b.code_hm
 GO
 

@@ -111,7 +111,7 @@ Friend Module Jobs
     ''' <summary>Removes what the tests seeded (all rows of the test council and the test scope).</summary>
     Friend Sub Clean()
         Dim dy = Codes(4)
-        For Each t In {"sanad1", "sanad2", "Coding", "dehyari", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "zamayem", "Ersal"}
+        For Each t In {"sanad1", "sanad2", "Coding", "dehyari", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "zamayem", "Ersal", "sal_mali"}
             Exec(set_data.con, "delete from " & t & " where " & If(t = "Coding", "CodeDy", "code_dy") & " = @p0", dy)
         Next
         Exec(set_data.con, "delete from Coding where CodeA = @p0", Codes(0))

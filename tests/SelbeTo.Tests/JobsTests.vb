@@ -98,4 +98,29 @@ Public Class JobsTests
         Assert.Equal({500D, 120D, 380D}, {CDec(kol("mab_bad")), CDec(kol("mab_bas")), CDec(kol("mande"))})
         Assert.Equal("بانک ملی", rows.Single(Function(r) r("noe").ToString() = "3")("name_k").ToString())
     End Sub
+
+    <Fact>
+    Public Sub BudgetSettlementSplitsRealisedRevenueBySharesAndLeavesTheBalance()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        Jobs.Exec(set_data.con, "insert into sal_mali (code, name, shoro, payan, code_a, code_dy) values (1402, N'1402', '1402/01/01', '1402/12/29', @p0, @p1)", Jobs.Codes(0), Jobs.Codes(4))
+        Jobs.Account(1402, 6, 1, 1, 0, 0, "عوارض")
+        Jobs.Account(1402, 6, 1, 1, 1, 1, "عوارض ساختمانی")
+        ' Approved with 60% to current spending; 10,000 rials realised, 3,000 spent on current duties.
+        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 50000, 50000, 60)
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 10000)
+        Jobs.Voucher(1402, 2, "1402/03/10", 7, 1, 1, 1, 1, 3000, 0)
+        Dim f = Jobs.ReportsWindow(1)
+        Jobs.Field(Of ComboBox)(f, "c21").SelectedIndex = 2
+        Jobs.Field(Of ComboBox)(f, "c11").SelectedIndex = 0
+        Jobs.Field(Of Control)(f, "t11").Text = "1402/06/31"
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of bodje_p_11)(s.Report)
+        Dim rows = s.Tables.Single(Function(t) t.TableName = "tafrig").Rows.Cast(Of DataRow)().ToList()
+        Assert.Equal({"عوارض", "10", "6", "4"}, {rows(0)("name_daramad").ToString(), rows(0)("jam_d").ToString(), rows(0)("sahm_jar").ToString(), rows(0)("sahm_omrani").ToString()})
+        Assert.Equal({"وظيفه خدمات اداري", "3"}, {rows(0)("name_h").ToString(), rows(0)("mahal_j").ToString()})
+        Assert.Equal(7.0, CDbl(rows.Single(Function(r) r("name_h").ToString() = "موجودي آخر دوره")("jam_j")))
+        Assert.Equal(10D, CDec(s.Param("sum_k_daramad")))
+    End Sub
 End Class
