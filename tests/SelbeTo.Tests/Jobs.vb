@@ -158,8 +158,8 @@ Friend Module Jobs
         End Function
     End Class
 
-    ''' <summary>Runs a job and collects what it shows; modal windows other than its wait window are closed.</summary>
-    Friend Function Run(ByVal job As Action, Optional ByVal keepOpen As Func(Of Form, Boolean) = Nothing) As Shown
+    ''' <summary>Runs a job and collects what it shows; modal windows other than its wait window are closed (onForm works in each that is no preview first).</summary>
+    Friend Function Run(ByVal job As Action, Optional ByVal onForm As Action(Of Form) = Nothing) As Shown
         Dim s As New Shown
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
@@ -174,8 +174,9 @@ Friend Module Jobs
                                            Next
                                        Else
                                            s.Messages.Add(String.Join(" ", Texts(f)))
+                                           If onForm IsNot Nothing Then onForm(f)
                                        End If
-                                       If keepOpen Is Nothing OrElse Not keepOpen(f) Then f.Close()
+                                       f.Close()
                                    Next
                                End Sub
         timer.Start()

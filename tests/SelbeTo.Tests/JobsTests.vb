@@ -123,4 +123,41 @@ Public Class JobsTests
         Assert.Equal(7.0, CDbl(rows.Single(Function(r) r("name_h").ToString() = "موجودي آخر دوره")("jam_j")))
         Assert.Equal(10D, CDec(s.Param("sum_k_daramad")))
     End Sub
+
+    <Fact>
+    Public Sub BudgetFormsPrintTheApprovedRevenueOfTheScopeForTheYear()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        Jobs.Exec(set_data.con, "insert into sal_mali (code, name, shoro, payan, code_a, code_dy) values (1402, N'1402', '1402/01/01', '1402/12/29', @p0, @p1)", Jobs.Codes(0), Jobs.Codes(4))
+        Dim f = Jobs.ReportsWindow(0)
+        Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 1
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of bodje_ms_1)(s.Report)
+        Assert.Equal({"1400", "1401"}, {s.Param("sal_magabl").ToString(), s.Param("sal_gabl").ToString()})
+        Assert.StartsWith("{budje_pishnahadi_daramad_show.salmali}=1402 ", s.Report.RecordSelectionFormula)
+        Assert.EndsWith(" and {budje_pishnahadi_daramad_show.Id}=" & Jobs.ScopeId & " ", s.Report.RecordSelectionFormula)
+    End Sub
+
+    <Fact>
+    Public Sub OneCouncilsVouchersListEachVoucherWithItsTotals()
+        Jobs.Start("1402")
+        Jobs.OneCouncilInScope()
+        Jobs.Voucher(1402, 1, "1402/02/10", 1, 12, 3, 0, 0, 500, 0)
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 500)
+        Jobs.Voucher(1402, 2, "1402/03/01", 7, 1, 1, 1, 1, 120, 0)
+        Dim f = Jobs.ReportsWindow(3)
+        Dim listed As New List(Of String)
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"),
+                         Sub(w)
+                             If Not TypeOf w Is Form_moro_asnad Then Return
+                             Jobs.Field(Of Button)(w, "ButtonX2").PerformClick()
+                             For Each r As DataGridViewRow In Jobs.Field(Of DataGridView)(w, "DataGridView1").Rows
+                                 listed.Add(String.Join(" ", {0, 1, 4, 5, 7}.Select(Function(i) Convert.ToString(r.Cells(i).Value).Trim())))
+                             Next
+                         End Sub)
+        Assert.True(s.Forms.OfType(Of Form_moro_asnad)().Any(), String.Join("|", s.Messages))
+        Assert.Equal({"1 1402/02/10 500 500 2", "2 1402/03/01 120 0 1"}, listed.OrderBy(Function(x) x).ToArray())
+        Assert.Equal({"t-dy", "03"}, {modPublic.code_dy, modPublic.code_da})
+    End Sub
 End Class
