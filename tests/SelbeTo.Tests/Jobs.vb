@@ -75,12 +75,17 @@ Friend Module Jobs
     Friend Sub OneCouncilInScope()
         Dim c = Codes
         Exec(set_data.con_Sys, "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (@p0, @p1, @p2, @p3, @p4, @p5, 1, 1, 1, 1, 1, '5')", ScopeId, c(0), c(1), c(2), c(3), c(4))
+        Council()
+        modPublic.IdDeh = ScopeId.ToString
+    End Sub
+
+    Friend Sub Council()
+        Dim c = Codes
         Exec(set_data.con_Sys, "insert into shahrastan (code_a, code_sh, name_sh) values (@p0, @p1, N'شهرستان آزمون')", c(0), c(1))
         Exec(set_data.con_Sys, "insert into bakhsh (code_a, code_sh, code_b, name_b) values (@p0, @p1, @p2, N'بخش آزمون')", c(0), c(1), c(2))
         Exec(set_data.con_Sys, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy) values (@p0, @p1, @p2, @p3, @p4, N'دهیاری آزمون')", c(0), c(1), c(2), c(3), c(4))
         Exec(set_data.con, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, Sabt) values (@p0, @p1, @p2, @p3, @p4, N'دهیاری آزمون', 1)", c(0), c(1), c(2), c(3), c(4))
         Exec(Fensaro.set_data.con, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, sabt) values (@p0, @p1, @p2, @p3, @p4, N'دهیاری آزمون', 1)", c(0), c(1), c(2), c(3), c(4))
-        modPublic.IdDeh = ScopeId.ToString
     End Sub
 
     ''' <summary>A voucher of the test council: one line on account g/k/m/t/t2 with its debit and credit.</summary>
@@ -120,6 +125,7 @@ Friend Module Jobs
             Exec(set_data.con_Sys, "delete from " & t & " where code_a = @p0", Codes(0))
         Next
         Exec(Fensaro.set_data.con, "delete from dehyari where code_a = @p0", Codes(0))
+        Exec(Fensaro.set_data.con_Sys, "delete from UserD where id = @p0", 9001)
         modPublic.IdDeh = "0"
     End Sub
 

@@ -160,4 +160,22 @@ Public Class JobsTests
         Assert.Equal({"1 1402/02/10 500 500 2", "2 1402/03/01 120 0 1"}, listed.OrderBy(Function(x) x).ToArray())
         Assert.Equal({"t-dy", "03"}, {modPublic.code_dy, modPublic.code_da})
     End Sub
+
+    <Fact>
+    Public Sub ScopeChoiceAddsTheCountiesOfTheUsersProvinceToTheSession()
+        Jobs.Start("1402")
+        Jobs.Council()
+        ' The user may report on province 90 (its rights in the main program's system database).
+        Jobs.Exec(Fensaro.set_data.con_Sys, "insert into UserD (id, code_a, code_sh, code_b, code_da, code_dy, Sath) values (@p0, @p1, '0', '0', '0', '0', '1')", 9001, Jobs.Codes(0))
+        Dim f = Jobs.ReportsWindow(4)
+        Dim session As String = modPublic.IdDeh
+        Assert.NotEqual("0", session)
+        Dim s = Jobs.Run(Sub() Jobs.Field(Of Button)(f, "ButtonX1").PerformClick(),
+                         Sub(w) If TypeOf w Is Frm_EntakhabGozareshSharstan Then Jobs.Field(Of Button)(w, "ButtonX4").PerformClick())
+        Assert.True(s.Forms.OfType(Of Frm_EntakhabGozareshSharstan)().Any(), String.Join("|", s.Messages))
+        Dim chosen = Jobs.Query(set_data.con_Sys, "select code_a, code_sh, Sath from dehyarientekab where Id = @p0 order by Sath", CInt(session))
+        Assert.Equal({"90 1", "90 01 2"}, chosen.Rows.Cast(Of DataRow)().Select(Function(r) (r(0).ToString().Trim() & " " & r(1).ToString().Trim() & " " & r(2).ToString()).Replace("  ", " ")).ToArray())
+        ' The reports now take in the council of that county.
+        Assert.Equal("t-dy", Jobs.Query(set_data.con, "select code_dy from dehyariShow where Id = @p0 and Sath = '2'", CInt(session)).Rows(0)(0).ToString())
+    End Sub
 End Class
