@@ -178,4 +178,22 @@ Public Class JobsTests
         ' The reports now take in the council of that county.
         Assert.Equal("t-dy", Jobs.Query(set_data.con, "select code_dy from dehyariShow where Id = @p0 and Sath = '2'", CInt(session)).Rows(0)(0).ToString())
     End Sub
+
+    <Fact>
+    Public Sub ChoosingAFiscalYearSetsTheYearTheReportsRead()
+        Jobs.Start("1402")
+        For Each y In {1401, 1402}
+            Jobs.Exec(set_data.con, "insert into sal_mali (code, name, shoro, payan, code_a, code_dy) values (@p0, N'سال', @p1, @p2, @p3, @p4)", y, y & "/01/01", y & "/12/29", Jobs.Codes(0), Jobs.Codes(4))
+        Next
+        Dim s = Jobs.Run(Sub() Jobs.Opened(Of Form_entakhab_salmali)().ShowDialog(),
+                         Sub(w)
+                             Dim g = Jobs.Field(Of DataGridView)(w, "DataGridView1")
+                             Dim row = g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(0).Value.ToString() = "1401")
+                             g.CurrentCell = row.Cells(0)
+                             ' A double click on the year.
+                             GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(0, row.Index)})
+                         End Sub)
+        Assert.True(s.Forms.OfType(Of Form_entakhab_salmali)().Any())
+        Assert.Equal("1401", set_data.id_salmali)
+    End Sub
 End Class
