@@ -22,7 +22,12 @@ Public Class SplashScreen
         Controls.Add(Label1)
     End Sub
 
-    Private Sub SplashScreen_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    ' Shown is raised only the first time a form shows; the reports show this one window each time.
+    Private Sub SplashScreen_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
+        If Visible AndAlso noe <> 0 Then BeginInvoke(New MethodInvoker(AddressOf Fill))
+    End Sub
+
+    Private Sub Fill()
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
         Try
