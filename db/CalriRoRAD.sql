@@ -13,7 +13,8 @@ CREATE TABLE [dbo].[AllDeh] (
     [Bakhsh] nvarchar(50) NULL,
     [Dehestan] nvarchar(50) NULL,
     [Abadi] nvarchar(50) NULL,
-    [id] int NULL,
+    -- The council's five codes joined (frm_main.4.vb), far beyond int for real codes.
+    [id] nvarchar(50) NULL,
     [CodeDy] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,

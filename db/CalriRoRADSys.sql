@@ -24,6 +24,8 @@ CREATE TABLE [dbo].[dahastan] (
 )
 GO
 
+-- The columns SelbeTo's start fills from the company's councils (frm_main.4.vb Shown inserts them
+-- by position: the company's dehyari columns up to sabt, then E1 and the five scope flags).
 CREATE TABLE [dbo].[dehyari] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
@@ -38,30 +40,12 @@ CREATE TABLE [dbo].[dehyari] (
     [arm] image NULL,
     [codeing_p] bit NULL,
     [Sabt] bit NULL,
-    [ShowArm] nvarchar(50) NULL,
-    [Daraje] nvarchar(50) NULL,
-    [Groh] nvarchar(50) NULL,
-    [Jamiyat] numeric(18, 0) NULL DEFAULT ((0)),
-    [Kanevar] nvarchar(50) NULL,
-    [Bostan] nvarchar(50) NULL,
-    [AtashNeshani] nvarchar(50) NULL,
-    [GameZobale] nvarchar(50) NULL,
-    [HamleZpbale] nvarchar(50) NULL,
-    [GolzarShohada] nvarchar(50) NULL,
-    [Aramestan] nvarchar(50) NULL,
-    [Gasalkhane] nvarchar(50) NULL,
-    [email] nvarchar(50) NULL,
-    [NameLatin] nvarchar(max) NULL,
-    [ShenaseMaliyati] nvarchar(max) NULL,
-    [KilidKhososi] nvarchar(max) NULL,
-    [sh_egtasadi] nvarchar(20) NULL,
-    [KilidOmomi] nvarchar(max) NULL,
+    [E1] int NULL DEFAULT ((0)),
     [SabtOs] nvarchar(50) NULL,
     [SabtSh] int NULL DEFAULT ((0)),
     [SabtBa] nvarchar(50) NULL,
     [SabtDa] nvarchar(50) NULL,
-    [SabtDy] nvarchar(50) NULL,
-    [E1] int NULL DEFAULT ((0))
+    [SabtDy] nvarchar(50) NULL
 )
 GO
 
@@ -82,9 +66,10 @@ CREATE TABLE [dbo].[dehyarientekab] (
 )
 GO
 
+-- In astan's column order: SelbeTo refreshes it with "insert into Ostan select * from <company>.dbo.astan".
 CREATE TABLE [dbo].[Ostan] (
-    [name_a] nvarchar(200) NULL,
-    [code_a] char(10) NULL
+    [code_a] char(10) NULL,
+    [name_a] nvarchar(200) NULL
 )
 GO
 

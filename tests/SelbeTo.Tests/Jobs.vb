@@ -202,4 +202,34 @@ Friend Module Jobs
     Friend Sub Press(ByVal f As Form, ByVal button As String)
         Field(Of ToolStripItem)(f, button).PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' The main window as the main program opens it in network mode (setting.ini naming the server,
+    ''' NoeShabake = 1, a company), shown; its load's sheet import throws here (no sheets, no OleDb
+    ''' under Mono) and, as a person pressing Continue, the window goes on.
+    ''' </summary>
+    Friend Function MainWindow() As Frm_main
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.WriteAllLines(Path.Combine(dir, "setting.ini"), {Server(), "Fensaro_Sys", "1"})
+        Environment.CurrentDirectory = dir
+        Fensaro.set_data.NoeShabake = 1
+        Fensaro.set_data.databaseName = "FensaroCompany"
+        Exec(set_data.con_Sys, "delete from shercat where id = 900")
+        Exec(set_data.con_Sys, "insert into shercat (id, name, database_name) values (900, N'test', 'FensaroCompany')")
+        SelbeTo.GogareshJameMostagel = False
+        Dim fr As New Frm_main
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(o, e)
+                                                                End Sub
+        AddHandler Application.ThreadException, onError
+        Try
+            Run(Sub()
+                    fr.Show()
+                    Application.DoEvents()
+                End Sub)
+        Finally
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Return fr
+    End Function
 End Module

@@ -196,4 +196,36 @@ Public Class JobsTests
         Assert.True(s.Forms.OfType(Of Form_entakhab_salmali)().Any())
         Assert.Equal("1401", set_data.id_salmali)
     End Sub
+
+    <Fact>
+    Public Sub StartCarriesTheCommonChartForwardAndRefreshesTheCouncils()
+        Jobs.Start("1402")
+        Jobs.Council()
+        Jobs.Account(1396, 6, 1, 1, 1, 1, "عوارض", "00")
+        Dim fr = Jobs.MainWindow()
+        Try
+            Dim years = Jobs.Query(set_data.con, "select salmali from Coding where CodeA = @p0 and CodeDy = '00' order by salmali", Jobs.Codes(0))
+            Assert.Equal({1396, 1397, 1398, 1399}, years.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+            ' The councils of the main program's company, with their flags cleared.
+            Dim dy = Jobs.Query(set_data.con_Sys, "select name_dy, SabtDy from dehyari where code_dy = @p0", Jobs.Codes(4))
+            Assert.Equal("دهیاری آزمون", dy.Rows.Cast(Of DataRow)().Single()(0).ToString())
+        Finally
+            fr.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SessionEndDropsItsScopeAndClearsTheCouncilFlags()
+        Jobs.Start("1402")
+        Jobs.Council()
+        Dim fr = Jobs.MainWindow()
+        Jobs.Exec(set_data.con_Sys, "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (@p0, @p1, '', '', '', '', 1, 0, 0, 0, 0, '1')", Jobs.ScopeId, Jobs.Codes(0))
+        Jobs.Exec(set_data.con_Sys, "update dehyari set SabtDy = '1', SabtOs = '1' where code_dy = @p0", Jobs.Codes(4))
+        modPublic.IdDeh = Jobs.ScopeId.ToString
+        Jobs.Run(Sub() fr.Close())
+        StartTests.SignIn()
+        Assert.Empty(Jobs.Query(set_data.con_Sys, "select Id from dehyarientekab where Id = @p0", Jobs.ScopeId).Rows)
+        Dim flags = Jobs.Query(set_data.con_Sys, "select SabtDy, SabtOs from dehyari where code_dy = @p0", Jobs.Codes(4)).Rows(0)
+        Assert.Equal({"0", "0"}, {flags(0).ToString(), flags(1).ToString()})
+    End Sub
 End Class
