@@ -179,7 +179,7 @@ Friend Module Jobs
                                                s.Tables.Add(CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable))
                                            Next
                                        Else
-                                           s.Messages.Add(String.Join(" ", Texts(f)))
+                                           s.Messages.Add(String.Join(" ", Texts(f).Concat({MessageText(f)})))
                                            If onForm IsNot Nothing Then onForm(f)
                                        End If
                                        f.Close()
@@ -192,6 +192,12 @@ Friend Module Jobs
             timer.Stop()
         End Try
         Return s
+    End Function
+
+    ' A message box draws its text (Mono keeps it in the box's msgbox_text).
+    Private Function MessageText(ByVal f As Form) As String
+        Dim t = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(t Is Nothing, "", Convert.ToString(t.GetValue(f)))
     End Function
 
     Private Function Texts(ByVal c As Control) As IEnumerable(Of String)

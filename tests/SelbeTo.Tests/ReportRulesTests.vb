@@ -1,0 +1,116 @@
+Imports SelbeTo
+
+' The checks, rules and branches the report jobs rest on, run through the reports window.
+Public Class ReportRulesTests
+    Implements IDisposable
+
+    Public Sub New()
+        fensaro.GridBinding.Install()
+        Jobs.Start("1402")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+        Jobs.Clean()
+    End Sub
+
+    ' ---- What a report refuses ----
+
+    <Fact>
+    Public Sub BalancesAskForAnAccountThenForValidDates()
+        Jobs.OneCouncilInScope()
+        Dim f = Jobs.ReportsWindow(4)
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Null(s.Report)
+        Assert.Contains(s.Messages, Function(m) m.Contains("لطفا حساب مورد نظر را انتخاب نمایید"))
+        Jobs.Field(Of Control)(f, "TextboxX_chekadAll2").Text = "بانک"
+        Jobs.Field(Of Control)(f, "tb1").Text = "1402/13/45"
+        s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Null(s.Report)
+        Assert.Contains(s.Messages, Function(m) m.Contains("لطفا تاریخ را صحیح وارد  نمایید"))
+    End Sub
+
+    <Fact>
+    Public Sub VouchersOpenOnlyForExactlyOneCouncil()
+        Jobs.OneCouncilInScope()
+        Jobs.Exec(set_data.con_Sys, "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (@p0, @p1, '01', '02', '03', 't-dy2', 1, 1, 1, 1, 1, '5')", Jobs.ScopeId, Jobs.Codes(0))
+        Dim f = Jobs.ReportsWindow(3)
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Empty(s.Forms.OfType(Of Form_moro_asnad)())
+        Assert.Contains(s.Messages, Function(m) m.Contains("لطفا فقط یک دهیاری انتخاب نمایید"))
+    End Sub
+
+    <Fact>
+    Public Sub SettlementRefusesADateThatIsNoDate()
+        Jobs.OneCouncilInScope()
+        Dim f = Jobs.ReportsWindow(1)
+        Jobs.Field(Of Control)(f, "t11").Text = "1402/02/40"
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Null(s.Report)
+        Assert.Contains(s.Messages, Function(m) m.Contains("لطفا تاريخ را صحيح وارد نماييد"))
+    End Sub
+
+    ' ---- Rules ----
+
+    <Fact>
+    Public Sub OpeningTheReportsNumbersEachAccountByItsLevel()
+        Jobs.Account(1402, 1, 12, 0, 0, 0, "بانک")
+        Jobs.Account(1402, 1, 12, 3, 0, 0, "بانک ملی")
+        Jobs.Account(1402, 1, 12, 3, 4, 7, "شعبه")
+        Jobs.ReportsWindow(4)
+        Dim codes = Jobs.Query(set_data.con, "select CodeH from Coding where CodeA = @p0 order by CodeM, codet1", Jobs.Codes(0))
+        Assert.Equal({"112", "112003", "112003004007"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString().Trim()).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub AUserOfOneCountyCannotWidenTheScope()
+        Jobs.Council()
+        Jobs.Exec(Fensaro.set_data.con_Sys, "insert into UserD (id, code_a, code_sh, code_b, code_da, code_dy, Sath) values (9001, @p0, @p1, '0', '0', '0', '2')", Jobs.Codes(0), Jobs.Codes(1))
+        Dim f = Jobs.ReportsWindow(4)
+        Assert.Equal("01", modPublic.IdSh)
+        Assert.False(Jobs.Field(Of Control)(f, "BtnHesabDeh").Enabled)
+        Assert.False(Jobs.Field(Of Control)(f, "ButtonX1").Enabled)
+        Assert.True(Jobs.Field(Of Control)(f, "ButtonX2").Enabled)
+        Dim row = Jobs.Query(set_data.con_Sys, "select code_sh, Sath from dehyarientekab where Id = @p0", CInt(modPublic.IdDeh)).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"01", "2"}, {row(0).ToString().Trim(), row(1).ToString()})
+    End Sub
+
+    <Fact>
+    Public Sub TheBlankBudgetFormListsEveryLineOfTheYear()
+        Jobs.OneCouncilInScope()
+        Dim f = Jobs.ReportsWindow(0)
+        Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 4
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.IsType(Of bodje_p_1)(s.Report)
+        Assert.Equal(0, CInt(s.Param("noe")))
+        Assert.DoesNotContain("mab_", s.Report.RecordSelectionFormula)
+    End Sub
+
+    <Fact>
+    Public Sub TheTrialBalanceOfDraftsLeavesOutPostedVouchers()
+        Jobs.OneCouncilInScope()
+        Jobs.Account(1402, 1, 12, 0, 0, 0, "بانک")
+        Jobs.Voucher(1402, 1, "1402/02/10", 1, 12, 0, 0, 0, 500, 0)
+        Jobs.Voucher(1402, 2, "1402/03/01", 1, 12, 0, 0, 0, 0, 120)
+        Jobs.Exec(set_data.con, "update sanad1 set sabt_m = 0 where code_s = 2 and code_dy = @p0", Jobs.Codes(4))
+        Dim f = Jobs.ReportsWindow(2)
+        Jobs.Field(Of ComboBox)(f, "cT2").SelectedIndex = 1
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Dim kol = s.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("noe").ToString() = "4" AndAlso CInt(r("code_k")) = 12)
+        Assert.Equal({0D, 120D}, {CDec(kol("mab_bad")), CDec(kol("mab_bas"))})
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsInThousandsScaleTheBudget()
+        Jobs.OneCouncilInScope()
+        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 1500, 2000, 60)
+        Dim f = Jobs.ReportsWindow(5)
+        f.code_ga = 6 : f.code_ka = 1
+        Jobs.Field(Of Control)(f, "TextboxX_chekadAll3").Text = "601"
+        Jobs.Field(Of ComboBox)(f, "c4").SelectedIndex = 1
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Equal(2000000D, CDec(s.Tables.Single().Rows(0)("bodje")))
+    End Sub
+End Class
