@@ -195,7 +195,7 @@ Friend Module Jobs
     End Function
 
     ' A message box draws its text (Mono keeps it in the box's msgbox_text).
-    Private Function MessageText(ByVal f As Form) As String
+    Friend Function MessageText(ByVal f As Form) As String
         Dim t = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return If(t Is Nothing, "", Convert.ToString(t.GetValue(f)))
     End Function

@@ -228,4 +228,42 @@ Public Class JobsTests
         Dim flags = Jobs.Query(set_data.con_Sys, "select SabtDy, SabtOs from dehyari where code_dy = @p0", Jobs.Codes(4)).Rows(0)
         Assert.Equal({"0", "0"}, {flags(0).ToString(), flags(1).ToString()})
     End Sub
+
+    <Fact>
+    Public Sub SeedingGivesACouncilWithoutAccountsTheTemplatesChart()
+        Jobs.Start("1402")
+        ' A council of province 03 with no chart yet, and the template council's chart.
+        Jobs.Exec(set_data.con_Sys, "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (9002, '03', '02', '02', '0001', 't-03dy', 1, 1, 1, 1, 1, '5')")
+        Jobs.Exec(set_data.con, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, Sabt) values ('03', '02', '02', '0001', 't-03dy', N'دهیاری بی حساب', 1)")
+        Jobs.Exec(set_data.con, "insert into Coding (CodeA, CodeSh, CodeB, CodeDa, CodeDy, salmali, codeg, codek, CodeM, codet1, codet2, CodeH, name, Sath, Sabt) values ('03', '02', '02', '0001', '012032267', 1402, 1, 12, 0, 0, 0, '112', N'بانک', 2, 0)")
+        Try
+            Dim fr As New Frm_main
+            ' The hidden copy button: the copy runs on a thread of its own.
+            GetType(Frm_main).GetMethod("Button1_Click_1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fr, {fr, EventArgs.Empty})
+            Dim copied As DataTable = Nothing
+            Using watch As New Data.SqlClient.SqlConnection(set_data.con.ConnectionString)
+                watch.Open()
+                For i = 1 To 100
+                    copied = Jobs.Query(watch, "select CodeA, salmali, codeg, codek, name from Coding where CodeDy = 't-03dy'")
+                    If copied.Rows.Count > 0 Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+            End Using
+            ' The copy ends telling "Ok" in a message box of its thread, closed here as a person would.
+            Dim done As Form = Nothing
+            For i = 1 To 100
+                done = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) Jobs.MessageText(w) = "Ok")
+                If done IsNot Nothing Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.NotNull(done)
+            done.Invoke(New MethodInvoker(AddressOf done.Close))
+            Dim r = copied.Rows.Cast(Of DataRow)().Single()
+            Assert.Equal({"03", "1402", "1", "12", "بانک"}, r.ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        Finally
+            Jobs.Exec(set_data.con_Sys, "delete from dehyarientekab where Id = 9002")
+            Jobs.Exec(set_data.con, "delete from dehyari where code_dy = 't-03dy'")
+            Jobs.Exec(set_data.con, "delete from Coding where CodeDy in ('t-03dy', '012032267')")
+        End Try
+    End Sub
 End Class
