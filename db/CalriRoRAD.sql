@@ -1414,9 +1414,14 @@ WHERE b.salmali = @sal AND b.code_g = 6 AND b.Id = @Id
 GROUP BY b.code_g, b.code_k, b.code_m, b.name_m, b.code_hm
 GO
 
+-- Development budget lines (funding sources) of the villages in scope with the account names.
 CREATE VIEW [dbo].[budje_pishnahadi_hazineomrani_manabetamin_show] AS
-SELECT b.*
+SELECT b.*, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t, s.code_h_t2, s.name_t2,
+       d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy
 FROM dbo.[budje_pishnahadi_hazineomrani_manabetamin] AS b
+     INNER JOIN dbo.dehyariShow AS d ON d.code_a = b.code_a AND d.code_sh = b.code_sh AND d.code_b = b.code_b AND d.code_da = b.code_da AND d.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+        AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS

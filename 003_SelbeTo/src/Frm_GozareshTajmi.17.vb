@@ -8,19 +8,21 @@ Partial Public Class Frm_GozareshTajmi
     ''' Print8_2 (approved), Print8_3 (proposed supplement). Any other choice prints nothing and says so.
     ''' </summary>
     Private Sub print1()
-        If c2.SelectedIndex = 7 Then
-            Select Case c1.SelectedIndex
-                Case 0, 4
-                    Print8_1()
-                    Exit Sub
-                Case 1
-                    Print8_2()
-                    Exit Sub
-                Case 2
-                    Print8_3()
-                    Exit Sub
-            End Select
+        If c2.SelectedIndex <> 7 OrElse Not {0, 1, 2, 4}.Contains(c1.SelectedIndex) Then
+            Pmsgbox.ShowMessage(1, "این فرم برای سال های پیش از 1402 موجود نیست", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End If
-        Pmsgbox.ShowMessage(1, "این فرم برای سال های پیش از 1402 موجود نیست", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Select Case c1.SelectedIndex
+            Case 0, 4 : Print8_1()
+            Case 1 : Print8_2()
+            Case 2 : Print8_3()
+        End Select
+        ' Print8_* give the viewer the report; it is shown, or printed after confirmation, as the
+        ' other budget forms are.
+        If noe_print = "n" Then
+            Form_gozaresh.ShowDialog()
+        ElseIf Pmsgbox.ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+            CType(Form_gozaresh.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).PrintToPrinter(1, True, 1, 1000)
+        End If
     End Sub
 End Class

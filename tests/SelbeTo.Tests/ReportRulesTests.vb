@@ -113,4 +113,26 @@ Public Class ReportRulesTests
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
         Assert.Equal(2000000D, CDec(s.Tables.Single().Rows(0)("bodje")))
     End Sub
+
+    <Fact>
+    Public Sub BeforeYear1402TheBudgetSummaryIsBuiltFromTheApprovedShares()
+        Jobs.Start("1401")
+        Jobs.OneCouncilInScope()
+        Jobs.Account(1401, 6, 1, 1, 0, 0, "عوارض")
+        Jobs.Account(1401, 6, 1, 1, 1, 1, "عوارض ساختمانی")
+        Jobs.RevenueBudget(1401, 6, 1, 1, 1, 1, 50000, 50000, 60)
+        Dim f = Jobs.ReportsWindow(0)
+        Jobs.Field(Of ComboBox)(f, "c2").SelectedIndex = 7
+        Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 1
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of bodje_p_8)(s.Report)
+        Dim first = s.Tables.Single(Function(t) t.TableName = "tafrig").Rows(0)
+        Assert.Equal({"عوارض", "50000", "30000", "20000"}, {"name_daramad", "jam_d", "sahm_jar", "sahm_omrani"}.Select(Function(c) first(c).ToString()).ToArray())
+        ' Other forms of those years have no layout in the suite: the window says so.
+        Jobs.Field(Of ComboBox)(f, "c2").SelectedIndex = 0
+        s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.Null(s.Report)
+        Assert.Contains(s.Messages, Function(m) m.Contains("این فرم برای سال های پیش از 1402 موجود نیست"))
+    End Sub
 End Class
