@@ -135,4 +135,40 @@ Public Class ReportRulesTests
         Assert.Null(s.Report)
         Assert.Contains(s.Messages, Function(m) m.Contains("این فرم برای سال های پیش از 1402 موجود نیست"))
     End Sub
+
+    <Fact>
+    Public Sub PerformanceAlsoComesAsYearTotalsAndAsMonthlyFigures()
+        Jobs.OneCouncilInScope()
+        Jobs.Account(1402, 6, 1, 1, 1, 1, "درآمد آزمون", "00")
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 700)
+        Dim f = Jobs.ReportsWindow(6)
+        Dim totals = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton3"))
+        Dim monthly = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton1"))
+        Assert.IsType(Of amalkard)(totals.Report)
+        Assert.Equal({"بخش آزمون", "دهیاری آزمون", "700"}, totals.Tables.Single().Rows(0).ItemArray.Skip(1).Take(3).Select(Function(v) v.ToString()).ToArray())
+        Assert.IsType(Of amalkardmahRp2)(monthly.Report)
+        Dim second = monthly.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("code_dy").ToString() = "t-dy" AndAlso r("Mah").ToString() = "2")
+        Assert.Equal(700.0, CDbl(second("daramad")))
+    End Sub
+
+    <Fact>
+    Public Sub TheSettlementFormsProcedureSetsRealisedRevenueBesideTheBudget()
+        Jobs.OneCouncilInScope()
+        Jobs.Account(1402, 6, 1, 1, 1, 1, "عوارض ساختمانی")
+        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 50000, 60000, 60)
+        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 10000)
+        Jobs.Voucher(1402, 2, "1402/08/10", 6, 1, 1, 1, 1, 0, 5000)
+        ' Opening the window writes the procedure; form 9 reads it with the date and scope it is given.
+        Jobs.ReportsWindow(1)
+        Dim cmd As New Data.SqlClient.SqlCommand("tafrig_bodje_9", set_data.con) With {.CommandType = CommandType.StoredProcedure}
+        cmd.Parameters.AddWithValue("@sal", 1402)
+        cmd.Parameters.AddWithValue("@date", "1402/06/31")
+        cmd.Parameters.AddWithValue("@Id", ClsFunction.SetChapDehSp())
+        Dim t As New DataTable
+        Using da As New Data.SqlClient.SqlDataAdapter(cmd)
+            da.Fill(t)
+        End Using
+        Dim row = t.Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({10D, 50D, 60D}, {CDec(row("jam_vosoli")), CDec(row("mab_boje_m")), CDec(row("mab_boje_motamem"))})
+    End Sub
 End Class
