@@ -87,7 +87,7 @@ Partial Public Class Form_Kh_Vosol1
                     If tabdil(t2.Text) >= tabdil(ds.Tables("max").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) <= tabdil(ds.Tables("min").Rows(0).Item(0)) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                     a = True
                                 End If
                             Else
@@ -104,7 +104,7 @@ Partial Public Class Form_Kh_Vosol1
                 Else
                     If tabdil(t2.Text) >= tabdil(ds.Tables("max").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                 a = True
                             End If
                         Else
@@ -119,7 +119,7 @@ Partial Public Class Form_Kh_Vosol1
                 If Not IsDBNull(ds.Tables("min").Rows(0).Item(0)) Then
                     If tabdil(t2.Text) <= tabdil(ds.Tables("min").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                 a = True
                             End If
                         Else
@@ -131,7 +131,7 @@ Partial Public Class Form_Kh_Vosol1
                     End If
                 Else
                     If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                        If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                        If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                             a = True
                         End If
                     Else
