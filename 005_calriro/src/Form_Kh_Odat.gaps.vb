@@ -74,7 +74,7 @@ Partial Public Class Form_Kh_Odat
                     cmd.Parameters.AddWithValue("@s" & i, Val(row.Cells(31 + i).Value & ""))
                 Next
                 cmd.ExecuteNonQuery()
-                cmd.CommandText = "update daryaft2 set vaziat='odati', vaziat_farsi=N'عودتی' where id=@id"
+                cmd.CommandText = "update daryaft2 set vaziat='odati', vaziat_farsi=N'عودت شده' where id=@id"
                 cmd.ExecuteNonQuery()
             Else
                 cmd.CommandText = "update daryaft2 set vaziat=(select top(1) vaziatgabi from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali), vaziat_farsi=(select top(1) vaziat_farsi from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali) where id=@id and exists (select 1 from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali)"
