@@ -666,6 +666,52 @@ CREATE TABLE [dbo].[daramad_daramad] (
 )
 GO
 
+CREATE TABLE [dbo].[darkhast1] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [sanad] nvarchar(20) NULL,
+    [falag] char(1) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[darkhast2] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [Noe] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_mh] nvarchar(50) NULL,
+    [mab] numeric(15, 0) NULL DEFAULT ((0)),
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [code_gb] int NULL DEFAULT ((0)),
+    [code_kb] int NULL DEFAULT ((0)),
+    [code_mb] int NULL DEFAULT ((0)),
+    [code_tb] int NULL DEFAULT ((0)),
+    [code_t2b] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[daryaft1] (
     [salmali] int NULL,
     [code_d] int NULL,
@@ -849,7 +895,8 @@ CREATE TABLE [dbo].[daryaft3] (
     [mablag_nagd] int NULL,
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
-    [babat] nvarchar(50) NULL
+    [babat] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3678,7 +3725,23 @@ CREATE TABLE [dbo].[pardakht1] (
     [code_dar] nvarchar(50) NULL,
     [code_pay] nvarchar(50) NULL,
     [vagh] nvarchar(50) NULL,
-    [sh_fish] nvarchar(50) NULL
+    [sh_fish] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [nagde] nvarchar(50) NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_zv_daramad] int NULL
 )
 GO
 
@@ -6444,31 +6507,15 @@ GO
 
 CREATE VIEW [dbo].[pardakht1_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_g_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_g_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_gv_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
        CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
        CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_k_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_k_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_m_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_m_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_t2_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_t2_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_t_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_t_daryaftkonande],
-       CAST(NULL AS int) AS [code_zv_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(10)) AS [date_fish],
        CAST(NULL AS nvarchar(50)) AS [kolbadahi],
-       CAST(NULL AS nvarchar(50)) AS [nagde],
        CAST(NULL AS nvarchar(200)) AS [name_daramad],
        CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
        CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
        CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [sh_phish],
        CAST(NULL AS nvarchar(50)) AS [sh_phish1],
        CAST(NULL AS nvarchar(50)) AS [shomare_parvand1],
        CAST(NULL AS nvarchar(50)) AS [tasgit]
