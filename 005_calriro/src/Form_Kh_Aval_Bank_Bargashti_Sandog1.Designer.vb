@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Kh_Aval_Bank_Bargashti_Sandog1
     Inherits System.Windows.Forms.Form
 

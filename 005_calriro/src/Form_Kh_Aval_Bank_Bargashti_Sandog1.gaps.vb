@@ -44,7 +44,7 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
             DataGridView1.EndEdit()
         Catch ex As Exception
         End Try
-        Dim dt As DataTable = fill_table(AvalCommand("select * from " & AvalTable() & " where " & AvalKeys & " order by r, id"))
+        Dim dt As DataTable = fill_table(AvalCommand("select a.*, (select top(1) d.code_g_daramad from daryaft_daramad as d where d.Id=a.id and d.salmali=a.salmali) as code_g_daramad, (select top(1) d.code_k_daramad from daryaft_daramad as d where d.Id=a.id and d.salmali=a.salmali) as code_k_daramad, (select top(1) d.code_m_daramad from daryaft_daramad as d where d.Id=a.id and d.salmali=a.salmali) as code_m_daramad, (select top(1) d.code_t_daramad from daryaft_daramad as d where d.Id=a.id and d.salmali=a.salmali) as code_t_daramad, (select top(1) d.code_t2_daramad from daryaft_daramad as d where d.Id=a.id and d.salmali=a.salmali) as code_t2_daramad from " & AvalTable() & " as a where " & AvalKeys & " order by r, id"))
         For i As Integer = 0 To dt.Rows.Count - 1
             If Val(dt.Rows(i)("r").ToString) <> i + 1 Then
                 Dim up As SqlCommand = AvalCommand("update " & AvalTable() & " set r=@r where id=@id")
@@ -87,14 +87,14 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
     End Sub
 
     ''' <summary>
-    ''' Saves the current row to its table row (found by id, column 39).
+    ''' Saves the current row to its table row (found by id, column 39); the income account
+    ''' (columns 14-18) goes to the cheque's income split in daryaft_daramad, as on the receipt form.
     ''' </summary>
     Public Sub sabt2()
         Try
             Dim row As DataGridViewRow = DataGridView1.CurrentRow
             If row Is Nothing Then Exit Sub
-            Dim cols() As String = {"code_g_daramad", "code_k_daramad", "code_m_daramad", "code_t_daramad", "code_t2_daramad",
-                                    "code_g_h_a", "code_k_h_a", "code_m_h_a", "code_t_h_a", "code_t2_h_a", "code_gv_h_a", "code_zv_h_a",
+            Dim cols() As String = {"code_g_h_a", "code_k_h_a", "code_m_h_a", "code_t_h_a", "code_t2_h_a", "code_gv_h_a", "code_zv_h_a",
                                     "code_g_t_a", "code_k_t_a", "code_m_t_a", "code_t_t_a", "code_t2_t_a", "code_gv_t_a", "code_zv_t_a",
                                     "code_bank_shobe", "code_g_bank", "code_k_bank", "code_m_bank", "code_t_bank", "code_t2_bank"}
             Dim sets As String = "noe_chekA=@noe_chekA, mablag_chek=@mablag_chek, sh_chek=@sh_chek, date_chek=@date_chek, sh_jari=@sh_jari, shomare_parvand=@shomare_parvand, SharhChek=@SharhChek"
@@ -102,7 +102,8 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
                 sets &= ", " & c & "=@" & c
             Next
             Dim cmd As SqlCommand = AvalCommand("update " & AvalTable() & " set " & sets & " where id=@id")
-            cmd.Parameters.AddWithValue("@id", Val(row.Cells(39).Value & ""))
+            Dim id As Integer = CInt(Val(row.Cells(39).Value & ""))
+            cmd.Parameters.AddWithValue("@id", id)
             cmd.Parameters.AddWithValue("@noe_chekA", Trim(row.Cells(1).Value & ""))
             cmd.Parameters.AddWithValue("@mablag_chek", Val(Replace(row.Cells(2).Value & "", ",", "")))
             cmd.Parameters.AddWithValue("@sh_chek", Trim(row.Cells(3).Value & ""))
@@ -111,9 +112,20 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
             cmd.Parameters.AddWithValue("@shomare_parvand", Trim(row.Cells(12).Value & ""))
             cmd.Parameters.AddWithValue("@SharhChek", Trim(row.Cells(13).Value & ""))
             For i As Integer = 0 To cols.Length - 1
-                cmd.Parameters.AddWithValue("@" & cols(i), Val(row.Cells(14 + i).Value & ""))
+                cmd.Parameters.AddWithValue("@" & cols(i), Val(row.Cells(19 + i).Value & ""))
             Next
             cmd.ExecuteNonQuery()
+            If Val(row.Cells(14).Value & "") > 0 Then
+                cmd.CommandText = "delete from daryaft_daramad where Id=@id and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "insert into daryaft_daramad(Id, code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad, mablag_chek, salmali, code_gv_daramad, code_zv_daramad, code_a, code_sh, code_b, code_da, code_dy) values(@id, @g, @k, @m, @t, @t2, @mablag_chek, @salmali, 0, 0, @code_a, @code_sh, @code_b, @code_da, @code_dy)"
+                cmd.Parameters.AddWithValue("@g", Val(row.Cells(14).Value & ""))
+                cmd.Parameters.AddWithValue("@k", Val(row.Cells(15).Value & ""))
+                cmd.Parameters.AddWithValue("@m", Val(row.Cells(16).Value & ""))
+                cmd.Parameters.AddWithValue("@t", Val(row.Cells(17).Value & ""))
+                cmd.Parameters.AddWithValue("@t2", Val(row.Cells(18).Value & ""))
+                cmd.ExecuteNonQuery()
+            End If
         Catch ex As Exception
         End Try
     End Sub

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Kh_Daftar_As_Daryaftani
     Inherits System.Windows.Forms.Form
 
