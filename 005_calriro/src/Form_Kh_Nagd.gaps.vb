@@ -37,16 +37,17 @@ Partial Public Class Form_Kh_Nagd
 
     ''' <summary>
     ''' True when the cheque of row r may join this document: its status before (column 43) keeps
-    ''' it at the cashbox (also when returned) and no other document has taken it since the list
-    ''' was loaded. ralrator 1 explains a refusal; 3 (the select-all box) refuses silently.
+    ''' it at the cashbox (also when returned) and is still its status now, i.e. no other document
+    ''' has taken it since the list was loaded. ralrator 1 explains a refusal; 3 (the select-all
+    ''' box) refuses silently.
     ''' </summary>
     Private Function chek_in_sandog(ByVal r As Integer, ByVal ralrator As Integer, ByVal vaziat As String) As Boolean
-        Dim ok As Boolean = vaziat = "" Or vaziat = "nazdesandog" Or vaziat = "bargashti" Or vaziat = "nazdesandogbargashti"
+        Dim ok As Boolean = vaziat = "nazdesandog" Or vaziat = "bargashti" Or vaziat = "nazdesandogbargashti"
         If ok Then
-            Dim cmd As SqlCommand = NagdCommand("select count(*) from nagde_vagozari_daryafty2 where id_chek=@id_chek and code<>@code and id_r>=@id_r and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
-            cmd.Parameters.AddWithValue("@id_chek", Val(DataGridView1.Rows(r).Cells(27).Value & ""))
-            cmd.Parameters.AddWithValue("@id_r", max_id_r_d(r, ""))
-            ok = Val(cmd.ExecuteScalar().ToString) = 0 OrElse max_id_r_d(r, "") = 0
+            Dim cmd As SqlCommand = NagdCommand("select vaziat from daryaft2 where id=@id")
+            cmd.Parameters.AddWithValue("@id", Val(DataGridView1.Rows(r).Cells(27).Value & ""))
+            Dim cur As Object = cmd.ExecuteScalar()
+            ok = cur IsNot Nothing AndAlso Not IsDBNull(cur) AndAlso Trim(cur.ToString) = vaziat
         End If
         If Not ok And ralrator = 1 Then
             Pmsgbox.ShowMessage(1, "چک مورد نظر استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
