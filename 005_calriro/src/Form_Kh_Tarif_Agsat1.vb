@@ -29,4 +29,14 @@ Public Class Form_Kh_Tarif_Agsat1
         RightToLeft = RightToLeft.Yes
         StartPosition = FormStartPosition.CenterScreen
     End Sub
+
+    ' The account chosen in the account picker is shown in t1/t2 (code and name). The instalment
+    ' plans of that account would be listed next; their table is not in the program's source, so
+    ' there is nothing to list.
+    Public Sub DbShow1()
+    End Sub
+    Public Sub DbShow2()
+    End Sub
+    Public Sub DbShow3()
+    End Sub
 End Class

@@ -45,4 +45,20 @@ Public Class Form_Kh_Tarif_Agsatjarayem1
         RightToLeft = RightToLeft.Yes
         StartPosition = FormStartPosition.CenterScreen
     End Sub
+    ''' <summary>
+    ''' The late-payment fines of the instalments set for this income account (code_*_daramad) and its
+    ''' related group/sub-group, due from t1 to t2; callers add up column 10 of dta. The instalment
+    ''' definitions (Form_Kh_Tarif_Agsat1) and their table are not in the program's source, so no plan
+    ''' is stored and dta keeps its columns with no rows: no fine is added.
+    ''' </summary>
+    Public Sub Mohasebe(ByVal code_gv As Integer, ByVal code_zv As Integer)
+        code_gv_daramad = code_gv
+        code_zv_daramad = code_zv
+        If dta.Columns.Count = 0 Then
+            For c As Integer = 0 To 10
+                dta.Columns.Add("c" & c)
+            Next
+        End If
+        dta.Rows.Clear()
+    End Sub
 End Class
