@@ -303,9 +303,11 @@ namespace DevComponents.DotNetBar
     public class BubbleBarTabCollection : Collection<BubbleBarTab> { }
 
     /// <summary>A row of the selected tab's buttons; a click on a button raises its Click.</summary>
-    public class BubbleBar : Control
+    public class BubbleBar : Control, ISupportInitialize
     {
         public BubbleBar() { SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer, true); }
+        public void BeginInit() { }
+        public void EndInit() { }
         public eBubbleButtonAlignment Alignment { get; set; }
         public bool AntiAlias { get; set; }
         public ElementStyle ButtonBackAreaStyle { get; } = new ElementStyle();

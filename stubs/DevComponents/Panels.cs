@@ -93,9 +93,12 @@ namespace DevComponents.DotNetBar.Controls
     /// positions count from below the title, so the children are moved down by the title's height
     /// once the panel is created.
     /// </summary>
-    public class GroupPanel : PanelControl
+    public class GroupPanel : PanelControl, ISupportInitialize
     {
         int appliedOffset;
+
+        public void BeginInit() { }
+        public void EndInit() { }
 
         [Browsable(true)]
         public override string Text { get => base.Text; set { base.Text = value; if (Created) ApplyOffset(); Invalidate(); } }
