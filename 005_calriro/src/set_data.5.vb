@@ -324,4 +324,55 @@ Partial Public Class set_data
 
         Next ii
     End Sub
+
+    ''' <summary>
+    ''' Gives the current fiscal year the two default accounts the legal-action step of received
+    ''' cheques posts to (pish_farz rows named اسناد حقوقی and طرف اسناد حقوقی, read by
+    ''' Form_sabt_sanada), taken from the year's memorandum subsidiary accounts whose name holds
+    ''' حقوقی (code_k 15 for the cheques, 16 for their counter account). Rows already there stay.
+    ''' </summary>
+    Public Shared Sub SetHesabAsnadHogogi()
+        If id_salmali = 0 Then Exit Sub
+        Dim pairs(,) As Object = {{"اسناد حقوقی", 15}, {"طرف اسناد حقوقی", 16}}
+        For p As Integer = 0 To 1
+            Try
+                Using cmd As New SqlCommand("select count(*) from pish_farz where salmali=@salmali and name_h=@name_h and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+                    AddYearParameters(cmd)
+                    cmd.Parameters.AddWithValue("@name_h", pairs(p, 0))
+                    If Val(cmd.ExecuteScalar().ToString) > 0 Then Continue For
+                End Using
+                Dim dt As New DataTable
+                Using cmd As New SqlCommand("select top(1) code_g,code_k,code_m,name_m from moein_hasab where salmali=@salmali and code_k=@code_k and name_m like N'%حقوق%' and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by code_g desc,code_m", ClsFunction.setcon())
+                    AddYearParameters(cmd)
+                    cmd.Parameters.AddWithValue("@code_k", pairs(p, 1))
+                    Using da As New SqlDataAdapter(cmd)
+                        da.Fill(dt)
+                    End Using
+                End Using
+                If dt.Rows.Count < 1 Then Continue For
+                Dim g As Integer = Val(dt.Rows(0)("code_g").ToString)
+                Dim k As Integer = Val(dt.Rows(0)("code_k").ToString)
+                Dim m As Integer = Val(dt.Rows(0)("code_m").ToString)
+                Using cmd As New SqlCommand("insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy) select @salmali,isnull(max(r),0)+1,@code_h,@name_h,@code_g,@code_k,@code_m,0,@code_a,@code_sh,@code_b,@code_da,@code_dy from pish_farz where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+                    AddYearParameters(cmd)
+                    cmd.Parameters.AddWithValue("@code_h", g.ToString & k.ToString("00") & m.ToString("000"))
+                    cmd.Parameters.AddWithValue("@name_h", pairs(p, 0))
+                    cmd.Parameters.AddWithValue("@code_g", g)
+                    cmd.Parameters.AddWithValue("@code_k", k)
+                    cmd.Parameters.AddWithValue("@code_m", m)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    Private Shared Sub AddYearParameters(ByVal cmd As SqlCommand)
+        cmd.Parameters.AddWithValue("@salmali", id_salmali)
+        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+    End Sub
 End Class
