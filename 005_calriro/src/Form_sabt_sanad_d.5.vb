@@ -212,7 +212,7 @@ Partial Public Class Form_sabt_sanad_d
                         ' the debit and credit totals differ.
                         tb2 = objDbfunctions.FunQry("SELECT        code_g_daramad,code_k_daramad,code_m_daramad,code_t_daramad,code_t2_daramad,mablag_chek,code_gv_daramad,code_zv_daramad  FROM  daryaft_daramad   where salmali='" & set_data.id_salmali.ToString() & "' and id=" & Val(Form_Kh_Vosol1.DataGridView1.Rows(i).Cells(31).Value.ToString()) & " ", ClsFunction.DataType.DataTable)
                         If tb2.Rows.Count > 0 Then
-                            For k = 0 To tb2.Rows.Count - 1
+                            For k As Integer = 0 To tb2.Rows.Count - 1
                                 Dim cmd1 As New SqlClient.SqlCommand
                                 cmd1.Connection = ClsFunction.setcon
                                 cmd1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"

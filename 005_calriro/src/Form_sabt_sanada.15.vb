@@ -233,7 +233,7 @@ Partial Public Class Form_sabt_sanada
                         ' the voucher continues with the income and account lines.
                         If tabel1.Rows.Count > 0 Then
 
-                            For sa = 0 To tabel1.Rows.Count - 1
+                            For sa As Integer = 0 To tabel1.Rows.Count - 1
 
                                 command = New SqlCommand
                                 command.Connection = ClsFunction.setcon
