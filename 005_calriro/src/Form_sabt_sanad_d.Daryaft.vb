@@ -149,7 +149,7 @@ Partial Public Class Form_sabt_sanad_d
             ocm.Parameters.AddWithValue("@date_s", Form_Kh_Daryaft2.t2.Text)
             ocm.Parameters.AddWithValue("@sharh", "")
             ocm.Parameters.AddWithValue("@taraz", True)
-            ocm.Parameters.AddWithValue("@sabt_m", SabtSanadN)
+            ocm.Parameters.AddWithValue("@sabt_m", False)
             ocm.Parameters.AddWithValue("@sabt_g", False)
             ocm.Parameters.AddWithValue("@code_a", code_a)
             ocm.Parameters.AddWithValue("@code_sh", code_sh)
