@@ -228,4 +228,34 @@ Partial Public Class Form_sanad_ha1a
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Typing a voucher number loads that voucher (as Form_sanad_ha1Del does); a number past the last
+    ''' voucher, or below one, is refused.
+    ''' </summary>
+    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.TextChanged
+        If Trim(TextBox1.Text) <> "" And Me.Visible = True Then
+            If Val(TextBox1.Text) <= 0 Then
+                TextBox1.Text = ""
+                Pmsgbox.ShowMessage(1, "شماره سند کوچکتر از یک مورد قبول نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+            If Val(TextBox1.Text) >= SanadDateCheck.MaxCode("sanad1") Then
+                TextBox1.Text = ""
+                Pmsgbox.ShowMessage(1, "شماره سند مورد نظر بزرگتر از آخرین سند می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+        End If
+        db_show_k()
+        ListBox1.Items.Clear()
+        TextBoxX1.Clear()
+    End Sub
+
+    Private Sub NewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewToolStripButton.Click
+        ne()
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveToolStripButton.Click
+        sabt()
+    End Sub
 End Class
