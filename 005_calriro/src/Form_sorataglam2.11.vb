@@ -10,7 +10,7 @@ Imports Fensaro.clsFunction
 Partial Public Class Form_sorataglam2
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_fensaro6 As fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextboxX_fensaro6 As fensaro.TextboxX_fensaroAll
 
     Private Sub AddGovahiLocationParameters(ByVal command As SqlCommand)
         command.Parameters.AddWithValue("@code_a", code_a & "")

@@ -13,8 +13,8 @@ Partial Public Class Form_sorataglam2
     Private copy_r As String
 
     Friend WithEvents BindingNavigator1 As System.Windows.Forms.BindingNavigator
-    Friend WithEvents TextboxX_fensaro5 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents TextboxX_fensaro1 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextboxX_fensaro5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaro1 As fensaro.TextboxX_fensaroAll
 
     Private Sub AddAreaParameters(cmd As SqlClient.SqlCommand)
         ' Concatenating with "" turns an unset code into an empty string, so each parameter always

@@ -8,8 +8,8 @@ Partial Public Class Form_sorataglam2
     Public date_sanad, Shomare_sanad, CodeHpay As String
     Public gpay, kpay, mpay, t1pay, t2pay, SumMabpay As String
 
-    Friend WithEvents TextboxX_fensaro3 As TextboxX_fensaro
-    Friend WithEvents TextboxX_fensaro2 As TextboxX_fensaro
+    Friend WithEvents TextboxX_fensaro3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_fensaro2 As fensaro.TextboxX_fensaroAll
 
 
     Private Sub sabt()

@@ -84,9 +84,9 @@ Partial Public Class Form_sorataglam2
                 sums(4) += Val(r("mab_pardakht").ToString)
                 sums(5) += Val(r("tadad").ToString)
             Next
-            TextboxX_fensaro1.Text = Math.Round(sums(0))
+            TextboxX_fensaro5.Text = Math.Round(sums(0))
             TextboxX_fensaro2.Text = Math.Round(sums(1))
-            TextboxX_fensaro5.Text = Math.Round(sums(2))
+            TextboxX_fensaro1.Text = Math.Round(sums(2))
             TextboxX_fensaro3.Text = Math.Round(sums(3))
             TextboxX_fensaro4.Text = Math.Round(sums(4))
             TextboxX_fensaro6.Text = Math.Round(sums(5))

@@ -12,7 +12,7 @@ Partial Public Class Form_sorataglam2
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TextBoxX4 As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents TextboxX_fensaro4 As calriro.fensaroTexbox.TextboxX_fensaro
+    Friend WithEvents TextboxX_fensaro4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TextBoxX3 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents CheckBoxX1 As DevComponents.DotNetBar.Controls.CheckBoxX
 

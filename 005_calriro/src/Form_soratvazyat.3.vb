@@ -3,9 +3,9 @@ Imports System.Data.SqlClient
 Partial Public Class Form_soratvazyat
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_chekad3 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextboxX_chekad4 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextboxX_chekad1 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextboxX_chekad3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekad4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekad1 As fensaro.TextboxX_fensaroAll
 
     Public Function chek_date(ByVal date_s As String) As Boolean
         chek_date = False

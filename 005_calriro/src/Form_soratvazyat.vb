@@ -170,6 +170,10 @@ Partial Public Class Form_soratvazyat
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The code names the totals boxes TextboxX_chekad1, 3 and 4 as well.
+        TextboxX_chekad1 = TextboxX_fensaro1
+        TextboxX_chekad3 = TextboxX_fensaro3
+        TextboxX_chekad4 = TextboxX_fensaro4
     End Sub
 
     'Form overrides dispose to clean up the component list.
