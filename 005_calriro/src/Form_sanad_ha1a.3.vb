@@ -4,8 +4,8 @@ Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
 
-    Friend WithEvents TextboxX_chekad1 As calriro.chekadTexbox.TextboxX_chekad
-    Friend WithEvents TextboxX_chekad2 As calriro.chekadTexbox.TextboxX_chekad
+    Friend WithEvents TextboxX_chekad1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekad2 As fensaro.TextboxX_fensaroAll
 
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then

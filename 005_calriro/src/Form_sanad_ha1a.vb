@@ -192,6 +192,10 @@ Partial Public Class Form_sanad_ha1a
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The code also names the voucher's reference box TextboxX_chekad1 and the amount box shown
+        ' over the grid TextboxX_chekad2.
+        TextboxX_chekad1 = TextboxX_fensaro1
+        TextboxX_chekad2 = TextboxX_fensaro2
     End Sub
 
     'Form overrides dispose to clean up the component list.
