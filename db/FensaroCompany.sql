@@ -4431,13 +4431,7 @@ CREATE TABLE [dbo].[soratVazyat2] (
     [Entekhab] bit NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0)),
     [code_ssanad] int NULL DEFAULT ((0)),
-    [mab_bes] numeric(18, 0) NULL DEFAULT ((0)),
-    [noe_hesab] nvarchar(50) NULL,
-    [darsad] numeric(18, 2) NULL DEFAULT ((0)),
-    [tozih] nvarchar(500) NULL,
-    [code_m1] int NULL DEFAULT ((0)),
-    [code_m2] int NULL DEFAULT ((0)),
-    [code_m3] int NULL DEFAULT ((0))
+    [mab_bes] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
 
