@@ -36,10 +36,10 @@ Partial Public Class Form_Main_mali_a1
     End Function
 
     ''' <summary>
-    ''' The receipt and revenue windows work on the treasury's receipt data: they open only when
+    ''' The receipt, revenue and payment windows work on the treasury's data: they open (and save) only when
     ''' the receipt or the revenue subsystem is on for this session (set by Fensaro at start).
     ''' </summary>
-    Private Function TestDaryaft() As Boolean
+    Public Function TestDaryaft() As Boolean
         If set_narmafzar.system_daryaft = False And set_narmafzar.system_daramad = False Then
             Pmsgbox.ShowMessage(1, "سیستم دریافت و درآمد فعال نمی باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
