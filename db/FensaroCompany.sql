@@ -4596,6 +4596,56 @@ CREATE TABLE [dbo].[soratVazyat2] (
 )
 GO
 
+-- Allocations (Form_Kh_Takhsis1): header and lines.
+CREATE TABLE [dbo].[Takhsis1] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [Mah] int NULL,
+    [date] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [sanad] int NULL DEFAULT ((0)),
+    [falag] nvarchar(50) NULL DEFAULT ('0'),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Takhsis2] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [Noe] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_mh] int NULL DEFAULT ((0)),
+    [name_hh] nvarchar(500) NULL,
+    [mab1] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab2] numeric(18, 0) NULL DEFAULT ((0)),
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [code_gb] int NULL DEFAULT ((0)),
+    [code_kb] int NULL DEFAULT ((0)),
+    [code_mb] int NULL DEFAULT ((0)),
+    [code_tb] int NULL DEFAULT ((0)),
+    [code_t2b] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
 -- Bravara's audit trail (ClsFunction.Amalkard's insert; calriro deletes a village's rows by code_dy).
 CREATE TABLE [dbo].[Table_Amalkard] (
     [Id] int IDENTITY(1,1) NOT NULL,

@@ -188,4 +188,12 @@ Partial Public Class Form_Tanzimat1
         CheckBox25.Checked = False
         DataGridView4.DataSource = Nothing
     End Sub
+
+    ''' <summary>
+    ''' Called by the chart of accounts as it opens, before it reads the coding: the settings it
+    ''' depends on are read afresh from samat and shercat.
+    ''' </summary>
+    Public Sub setCoding()
+        db_m_show()
+    End Sub
 End Class
