@@ -4,7 +4,7 @@ Partial Class Form_entakhab_hasab_pardakht
 
         ' ShartCodeHesab is spliced directly in front of "salmali". For the SQL to parse, it must
         ' be empty or a complete condition that ends with a connector.
-        dtab = objDbfunctions.FunQry("select *,(select sum(mablag_chek) from pardakht_daramad as d where d.id=" & Val(id_chek) & " and d.salmali=a.salmali and d.code_g_daramad=a.code_g and d.code_k_daramad=a.code_k and d.code_m_daramad=a.code_m and d.code_t_daramad=a.code_t and d.code_t2_daramad=a.code_t2 and d.code_a=a.code_a and d.code_sh=a.code_sh and d.code_b=a.code_b and d.code_da=a.code_da and d.code_dy=a.code_dy) as mablag_chek from  hasab_kol as a where " & ShartCodeHesab & " salmali  =" & id_salmali & "  " & s1 & s2 & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
+        dtab = objDbfunctions.FunQry("select *,(select sum(mablag_chek) from pardakht_daramad as d where d.id=" & Val(id_chek) & " and d.salmali=a.salmali and d.code_g_daramad=a.code_g and d.code_k_daramad=a.code_k and d.code_m_daramad=a.code_m and d.code_t_daramad=a.code_t and d.code_t2_daramad=a.code_t2 and d.code_a=a.code_a and d.code_sh=a.code_sh and d.code_b=a.code_b and d.code_da=a.code_da and d.code_dy=a.code_dy) as mablag_chek from  hasab_kol as a where " & ShartCodeHesab & " salmali  =" & id_salmali & "  " & s1 & s2 & s5 & s10 & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    order by code_g,code_k,code_m,code_t,code_t2", ClsFunction.DataType.DataTable)
 
         ' Unbinding first and turning off AutoGenerateColumns keeps the designer columns. Fields
         ' are then mapped by column position, so column 0 holds the cheque's share of the account and the hidden columns 7 to 11 carry the codes that
@@ -128,6 +128,12 @@ Partial Class Form_entakhab_hasab_pardakht
     Private Sub set_pardakht(ByVal g As Double, ByVal k As Double, ByVal m As Double, ByVal t As Double, ByVal t2 As Double,
                              ByVal gv As Double, ByVal zv As Double, ByVal m1 As Double, ByVal m2 As Double, ByVal m3 As Double,
                              ByVal code_h As String, ByVal code_vabaste As String, ByVal name_h As String)
+        ' Callers that open the picker themselves (noe above 100) read the pick from set_data.
+        set_data.code_h = code_h : set_data.name_h = name_h
+        set_data.code_v = If(code_vabaste = "0", "", code_vabaste)
+        set_data.code_g = g : set_data.code_k = k : set_data.code_m = m : set_data.code_t1 = t : set_data.code_t2 = t2
+        set_data.code_v1 = gv : set_data.code_v2 = zv
+        set_data.code_m1 = m1 : set_data.code_m2 = m2 : set_data.code_m3 = m3
         If Not Form_Kh_Pardakht1.Visible Then Exit Sub
         Dim r As DataGridViewRow = Form_Kh_Pardakht1.DataGridView1.CurrentRow
         Dim codes() As Double = {g, k, m, t, t2, gv, zv}
