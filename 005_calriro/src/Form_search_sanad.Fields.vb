@@ -10,5 +10,5 @@ Partial Class Form_search_sanad
     Public code_t12 As String = ""
     Public code_t2 As String = ""
     Public code_t22 As String = ""
-    Public noe As String = ""
+    Public noe As String = "0"
 End Class
