@@ -35,8 +35,7 @@ Partial Public Class Form_MororHesab1
         Return New Control() {c1, c2, c3, c4, c5, t1, t2, t3, c6, c7, c8, ch1, ch2, ch3, ch4}
     End Function
 
-    Private Sub Box_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c1.KeyDown, c2.KeyDown, c3.KeyDown, c4.KeyDown, c5.KeyDown, c6.KeyDown, c7.KeyDown, c8.KeyDown,
-                                                                                                      t1.KeyDown, t2.KeyDown, ch1.KeyDown, ch2.KeyDown, ch3.KeyDown
+    Private Sub Box_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c1.KeyDown, c2.KeyDown, c3.KeyDown, c4.KeyDown, c5.KeyDown, c6.KeyDown, c7.KeyDown, c8.KeyDown, t1.KeyDown, t2.KeyDown, ch1.KeyDown, ch2.KeyDown, ch3.KeyDown
         ' In a combo Up and Down pick the item; Enter goes on.
         Dim combo As Boolean = TypeOf sender Is ComboBox
         Dim l() As Control = tartib()

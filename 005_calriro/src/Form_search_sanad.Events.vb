@@ -49,8 +49,7 @@ Partial Public Class Form_search_sanad
         noe = 0
     End Sub
 
-    Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown, TextBox2.KeyDown, TextBox1.KeyDown, TextBox7.KeyDown, TextBox6.KeyDown, TextBox5.KeyDown,
-                                                                                                           TextBox13.KeyDown, TextBox14.KeyDown, ComboBox1.KeyDown
+    Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown, TextBox2.KeyDown, TextBox1.KeyDown, TextBox7.KeyDown, TextBox6.KeyDown, TextBox5.KeyDown, TextBox13.KeyDown, TextBox14.KeyDown, ComboBox1.KeyDown
         If e.KeyCode = Keys.F1 Then
             If sender Is TextBox3 Then entekhab_hesab(1)
             If sender Is TextBox2 Then entekhab_hesab(2)
@@ -71,8 +70,7 @@ Partial Public Class Form_search_sanad
         If e.KeyCode = Keys.Enter Then ToolStripButton1_Click(sender, e)
     End Sub
 
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress, TextBox2.KeyPress, TextBox1.KeyPress, TextBox7.KeyPress, TextBox6.KeyPress, TextBox5.KeyPress,
-                                                                                                                 TextBox13.KeyPress, TextBox14.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress, TextBox2.KeyPress, TextBox1.KeyPress, TextBox7.KeyPress, TextBox6.KeyPress, TextBox5.KeyPress, TextBox13.KeyPress, TextBox14.KeyPress, TextBox20.KeyPress, TextBox21.KeyPress
         If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = Chr(0)
         End If
@@ -84,6 +82,12 @@ Partial Public Class Form_search_sanad
 
     Private Sub ComboBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyUp
         If e.KeyCode = Keys.Delete And ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>F9 shows and Esc closes from any box, as the toolbar's texts say.</summary>
+    Private Sub Keys_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyUp, TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, TextBox4.KeyUp, TextBox5.KeyUp, TextBox6.KeyUp, TextBox7.KeyUp, TextBox8.KeyUp, TextBox13.KeyUp, TextBox14.KeyUp, TextBox15.KeyUp, TextBox20.KeyUp, TextBox21.KeyUp, ComboBox1.KeyUp
+        If e.KeyCode = Keys.F9 Then ToolStripButton1_Click(sender, e)
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     ''' <summary>As with the cheque numbers, the start amount is copied into the end amount.</summary>

@@ -74,12 +74,60 @@ Partial Public Class Form_search_sanad_kol
         End With
     End Sub
 
-    ''' <summary>Voucher numbers or dates: only the boxes of the chosen basis take input.</summary>
+    ''' <summary>
+    ''' Voucher numbers or dates, as in the trial balance filters: the chosen basis's boxes take
+    ''' input and start at the year's first and last voucher (or date), the other pair is emptied.
+    ''' </summary>
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged
-        TextBox1.Enabled = RadioButton1.Checked
-        TextBox2.Enabled = RadioButton1.Checked
-        TextBox3.Enabled = Not RadioButton1.Checked
-        TextBox4.Enabled = Not RadioButton1.Checked
+        If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
+        Dim sanad As Boolean = RadioButton1.Checked
+        TextBox1.Enabled = sanad
+        TextBox2.Enabled = sanad
+        TextBox3.Enabled = Not sanad
+        TextBox4.Enabled = Not sanad
+        If sanad Then
+            TextBox3.Text = "" : TextBox4.Text = ""
+            ' TextBox1 first: its TextChanged copies it into TextBox2.
+            TextBox1.Text = sanad1_hadd("min(code_s)", Nothing)
+            TextBox2.Text = sanad1_hadd("max(code_s)", Nothing)
+        Else
+            TextBox1.Text = "" : TextBox2.Text = ""
+            TextBox3.Text = sanad1_hadd("min(date_s)", Nothing)
+            TextBox4.Text = sanad1_hadd("max(date_s)", Nothing)
+        End If
+    End Sub
+
+    ''' <summary>The dates of the vouchers typed in TextBox1 and TextBox2, shown in TextBox3 and TextBox4.</summary>
+    Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox2.KeyUp
+        If Trim(TextBox1.Text) = "" Or Trim(TextBox2.Text) = "" Then Exit Sub
+        TextBox3.Text = sanad1_hadd("min(date_s)", Val(TextBox1.Text))
+        TextBox4.Text = sanad1_hadd("max(date_s)", Val(TextBox2.Text))
+    End Sub
+
+    ''' <summary>One aggregate over this year's vouchers (of one voucher number when code_s is given).</summary>
+    Private Function sanad1_hadd(ByVal agg As String, ByVal code_s As Object) As String
+        Try
+            Using cmd As New SqlClient.SqlCommand("select " & agg & " from sanad1 where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy" &
+                                                  If(code_s Is Nothing, "", " and code_s=@code_s"), ClsFunction.setcon())
+                cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
+                cmd.Parameters.AddWithValue("@code_a", code_a & "")
+                cmd.Parameters.AddWithValue("@code_sh", code_sh & "")
+                cmd.Parameters.AddWithValue("@code_b", code_b & "")
+                cmd.Parameters.AddWithValue("@code_da", code_da & "")
+                cmd.Parameters.AddWithValue("@code_dy", code_dy & "")
+                If code_s IsNot Nothing Then cmd.Parameters.AddWithValue("@code_s", CInt(code_s))
+                Return Trim(cmd.ExecuteScalar() & "")
+            End Using
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
+    ''' <summary>F9 shows, F6 prints and Esc closes from any box, as the toolbar's texts say.</summary>
+    Private Sub Keys_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyUp, TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, TextBox4.KeyUp, TextBox5.KeyUp, TextBox6.KeyUp, TextBox7.KeyUp, TextBox8.KeyUp, TextBox9.KeyUp, TextBox10.KeyUp, TextBox11.KeyUp, TextBox12.KeyUp, TextBox13.KeyUp, TextBox14.KeyUp, TextBox15.KeyUp, TextBox16.KeyUp, TextBox17.KeyUp, TextBox18.KeyUp, TextBox19.KeyUp, TextBox20.KeyUp, TextBox22.KeyUp, TextBox23.KeyUp, TextBox24.KeyUp, TextBoxX1.KeyUp, TextBoxX2.KeyUp, TextBoxX3.KeyUp, TextBoxX4.KeyUp, t1.KeyUp, t2.KeyUp, t3.KeyUp, t4.KeyUp, t5.KeyUp, t6.KeyUp, ComboBox1.KeyUp, ComboBox2.KeyUp, ComboBox3.KeyUp
+        If e.KeyCode = Keys.F9 Then ToolStripButton3_Click(sender, e)
+        If e.KeyCode = Keys.F6 Then PrintToolStripButton_Click(sender, e)
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     ' The order Enter/Down and Up walk through.
@@ -111,10 +159,7 @@ Partial Public Class Form_search_sanad_kol
         Form_Entekhabe_Hesab_koli.noe_frm = ""
     End Sub
 
-    Private Sub Box_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown, TextBox2.KeyDown, TextBox3.KeyDown, TextBox4.KeyDown,
-            TextBox7.KeyDown, TextBox6.KeyDown, TextBox5.KeyDown, TextBoxX1.KeyDown, TextBox15.KeyDown, TextBox14.KeyDown, TextBox13.KeyDown, TextBoxX2.KeyDown,
-            TextBox9.KeyDown, TextBoxX3.KeyDown, t1.KeyDown, t2.KeyDown, t3.KeyDown, TextBox11.KeyDown, TextBoxX4.KeyDown, t4.KeyDown, t5.KeyDown, t6.KeyDown,
-            TextBox22.KeyDown, TextBox23.KeyDown, TextBox17.KeyDown, TextBox18.KeyDown, ComboBox1.KeyDown, TextBox24.KeyDown, ComboBox3.KeyDown, ComboBox2.KeyDown, TextBox19.KeyDown, TextBox20.KeyDown
+    Private Sub Box_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown, TextBox2.KeyDown, TextBox3.KeyDown, TextBox4.KeyDown, TextBox7.KeyDown, TextBox6.KeyDown, TextBox5.KeyDown, TextBoxX1.KeyDown, TextBox15.KeyDown, TextBox14.KeyDown, TextBox13.KeyDown, TextBoxX2.KeyDown, TextBox9.KeyDown, TextBoxX3.KeyDown, t1.KeyDown, t2.KeyDown, t3.KeyDown, TextBox11.KeyDown, TextBoxX4.KeyDown, t4.KeyDown, t5.KeyDown, t6.KeyDown, TextBox22.KeyDown, TextBox23.KeyDown, TextBox17.KeyDown, TextBox18.KeyDown, ComboBox1.KeyDown, TextBox24.KeyDown, ComboBox3.KeyDown, ComboBox2.KeyDown, TextBox19.KeyDown, TextBox20.KeyDown
         If e.KeyCode = Keys.F1 Then
             Dim picks As New Dictionary(Of Object, Integer) From {{TextBox7, 1}, {TextBox6, 2}, {TextBox5, 3}, {TextBox15, 4}, {TextBox14, 5}, {TextBox13, 6}}
             Dim names As New Dictionary(Of Object, String) From {{TextBoxX1, "t2_1"}, {TextBoxX2, "t2_2"}, {TextBox9, "g_v1"}, {TextBox11, "g_v2"}, {TextBoxX3, "z_v1"}, {TextBoxX4, "z_v2"},
@@ -134,8 +179,7 @@ Partial Public Class Form_search_sanad_kol
         End If
     End Sub
 
-    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox9.KeyPress, TextBox11.KeyPress,
-                                                                                                                  TextBox17.KeyPress, TextBox18.KeyPress, TextBox22.KeyPress, TextBox23.KeyPress
+    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox9.KeyPress, TextBox11.KeyPress, TextBox17.KeyPress, TextBox18.KeyPress, TextBox22.KeyPress, TextBox23.KeyPress
         If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = Chr(0)
         End If
