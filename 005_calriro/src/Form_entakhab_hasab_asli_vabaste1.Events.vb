@@ -27,9 +27,12 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste1
         Form_tarif_hasab_Vabaste.ShowDialog()
     End Sub
 
-    ''' <summary>cm1 (expense/bank or all accounts) narrows the list db_goroh_show loads.</summary>
+    ''' <summary>
+    ''' cm1 (expense/bank or all accounts) narrows the list db_goroh_show loads. Load fills cm1
+    ''' before the form is up and Shown loads the list, so only the user's choice reloads here.
+    ''' </summary>
     Private Sub cm1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cm1.SelectedIndexChanged
-        db_goroh_show()
+        If cm1.Focused Then db_goroh_show()
     End Sub
 
     Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged

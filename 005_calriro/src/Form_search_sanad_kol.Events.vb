@@ -85,6 +85,8 @@ Partial Public Class Form_search_sanad_kol
         TextBox2.Enabled = sanad
         TextBox3.Enabled = Not sanad
         TextBox4.Enabled = Not sanad
+        ' Not while the designer code builds the form: the ranges are read once it is shown.
+        If Not Me.IsHandleCreated Then Exit Sub
         If sanad Then
             TextBox3.Text = "" : TextBox4.Text = ""
             ' TextBox1 first: its TextChanged copies it into TextBox2.
