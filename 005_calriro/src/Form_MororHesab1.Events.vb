@@ -14,6 +14,18 @@ Partial Public Class Form_MororHesab1
         ClsFunction.ExportToExcelDgGridEXKoli(GridEX1, Me.Text)
     End Sub
 
+    ''' <summary>"Remove filter": the filter boxes go back to their first choice and empty ranges.</summary>
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+        ShartZirk = ""
+        For Each c As ComboBox In New ComboBox() {c1, c2, c3, c4, c5, c6, c7, c8}
+            If c.Items.Count > 0 Then c.SelectedIndex = 0
+        Next
+        t1.Text = "" : t2.Text = "" : t3.Text = "" : t4.Text = ""
+        For Each c As CheckBox In New CheckBox() {ch1, ch2, ch3, ch4}
+            c.Checked = False
+        Next
+    End Sub
+
     ''' <summary>The grid's menu has nothing to act on while the grid is empty.</summary>
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         e.Cancel = GridEX1.RowCount = 0
