@@ -172,4 +172,43 @@ Partial Public Class Form_Budget_ManabeMasaref
         db_show()
 
     End Sub
+
+    ''' <summary>
+    ''' Lists the organisations (budje_masaref rows with Id above 20) with the resource and expense
+    ''' pair of the stage noe_form names and of the stage before it, in the column order the Load
+    ''' headers give; Id goes to the hidden last column. t5, t6, t1, t2 get the column sums, then
+    ''' set_jammablag recomputes the budget totals.
+    ''' </summary>
+    Private Sub db_show()
+        Dim f1 As String = "MabP", f2 As String = "MabPM", f3 As String = "MabMs", f4 As String = "MabMsM"
+        If noe_form = "Budget_Motamem_P" Then
+            f1 = "MabMs" : f2 = "MabMsM" : f3 = "MabMtP" : f4 = "MabMtPM"
+        ElseIf noe_form = "Budget_Motamem" Then
+            f1 = "MabMtP" : f2 = "MabMtPM" : f3 = "MabMt" : f4 = "MabMtM"
+        End If
+        Dim cmd As New SqlClient.SqlCommand("select Sharh, isnull(" & f1 & ",0) as m1, isnull(" & f2 & ",0) as m2, isnull(" & f3 & ",0) as m3, isnull(" & f4 & ",0) as m4, Id from budje_masaref " &
+            " where Id>20 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali order by Id", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        Dim dt As New DataTable
+        Dim da As New SqlClient.SqlDataAdapter(cmd)
+        da.Fill(dt)
+
+        DataGridView1.Rows.Clear()
+        Dim j1 As Double = 0, j2 As Double = 0, j3 As Double = 0, j4 As Double = 0
+        For Each r As DataRow In dt.Rows
+            DataGridView1.Rows.Add(Trim(r("Sharh").ToString), Val(r("m1").ToString), Val(r("m2").ToString), Val(r("m3").ToString), Val(r("m4").ToString), r("Id").ToString)
+            j1 += Val(r("m1").ToString) : j2 += Val(r("m2").ToString)
+            j3 += Val(r("m3").ToString) : j4 += Val(r("m4").ToString)
+        Next
+        t5.Text = j1
+        t6.Text = j2
+        t1.Text = j3
+        t2.Text = j4
+        set_jammablag()
+    End Sub
 End Class

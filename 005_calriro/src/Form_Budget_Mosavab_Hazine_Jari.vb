@@ -217,4 +217,112 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
         TextBoxX8.SelectionStart = Len(TextBoxX8.Text)
 
     End Sub
+
+    ''' <summary>
+    ''' Fills the grid with the proposed and approved lines of the chosen group (ComboBoxEx1: index 0
+    ''' code_k 1, else code_k 2) and a last total row, as Form_Budget_Motamem_Hazine_Jari does.
+    ''' </summary>
+    Private Sub dg_show()
+        Dim where1 As String
+        If ComboBoxEx1.SelectedIndex = 0 Then
+            where1 = " and (code_g='" & CodeGHazine & "'  and code_k='1' ) "
+        Else
+            where1 = " and (code_g='" & CodeGHazine & "'  and code_k='2' ) "
+        End If
+        Dim shart As String = " from budje_pishnahadi_hazinejari_show where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & where1
+        Dim s As String = "select code_h,name_t2,tadad_pishnadi,mab_pishnadi,tadad_mosavab,mab_mosavab,code_g,code_k,code_m,code_t, code_t2,'1' as noe "
+        s += ", (SELECT top(1)  name_k FROM  kol_hasab as a1 where budje_pishnahadi_hazinejari_show.salmali=salmali and  budje_pishnahadi_hazinejari_show.code_dy=code_dy   and  budje_pishnahadi_hazinejari_show.code_da=code_da   and  budje_pishnahadi_hazinejari_show.code_g=code_g     and  budje_pishnahadi_hazinejari_show.code_k=code_k )  as name1  "
+        s += " ,(SELECT  top(1)  name_m FROM moein_hasab as a2 where budje_pishnahadi_hazinejari_show.salmali=salmali and  budje_pishnahadi_hazinejari_show.code_dy=code_dy   and  budje_pishnahadi_hazinejari_show.code_da=code_da   and  budje_pishnahadi_hazinejari_show.code_g=code_g   and  budje_pishnahadi_hazinejari_show.code_k=code_k    and  budje_pishnahadi_hazinejari_show.code_m=code_m     )  as name2  "
+        s += " ,(SELECT  top(1)  name_t FROM tafsili_hasab as a3 where budje_pishnahadi_hazinejari_show.salmali=salmali and  budje_pishnahadi_hazinejari_show.code_dy=code_dy   and  budje_pishnahadi_hazinejari_show.code_da=code_da   and  budje_pishnahadi_hazinejari_show.code_g=code_g     and  budje_pishnahadi_hazinejari_show.code_k=code_k  and  budje_pishnahadi_hazinejari_show.code_m=code_m    and  budje_pishnahadi_hazinejari_show.code_t=code_t   )  as name3  "
+        s += shart
+        s += " union select '','جمع' as a,'0',sum(mab_pishnadi),'0',sum(mab_mosavab),'0','0','0','0', '0','2' as noe,'','',''" & shart & "  order by noe,code_h"
+        Dim DtS As DataTable = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = DtS
+        DataGridView1.Columns(0).DataPropertyName = "code_h"
+        DataGridView1.Columns(1).DataPropertyName = "name_t2"
+        DataGridView1.Columns(2).DataPropertyName = "tadad_pishnadi"
+        DataGridView1.Columns(3).DataPropertyName = "mab_pishnadi"
+        DataGridView1.Columns(4).DataPropertyName = "tadad_mosavab"
+        DataGridView1.Columns(5).DataPropertyName = "mab_mosavab"
+        DataGridView1.Columns(6).DataPropertyName = "code_g"
+        DataGridView1.Columns(7).DataPropertyName = "code_k"
+        DataGridView1.Columns(8).DataPropertyName = "code_m"
+        DataGridView1.Columns(9).DataPropertyName = "code_t"
+        DataGridView1.Columns(10).DataPropertyName = "code_t2"
+        DataGridView1.Columns(11).DataPropertyName = "name3"
+        DataGridView1.Columns(12).DataPropertyName = "name2"
+        DataGridView1.Columns(13).DataPropertyName = "name1"
+        DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+        For c As Integer = 0 To 10
+            DataGridView1.Columns(c).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        Next
+        If DtS.Rows.Count > 0 Then
+            DataGridView1.Rows(DataGridView1.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightYellow
+        End If
+        Try
+            DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+            Me.ActiveControl = DataGridView1
+            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(4)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Approved totals of the budget: revenue, current share, current and development spending and
+    ''' what is left, as Form_Budget_Mosavab_Hazine_Jari99 shows them; TextBoxX4 holds the chosen
+    ''' group's approved sum.
+    ''' </summary>
+    Private Sub set_jammablag()
+        objDbfunctions.FunQry("delete  from budje_pishnahadi_hazinejari  where code_g=0", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry("delete  from budje_pishnahadi_daramad  where code_g=0", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry("delete  from budje_pishnahadi_hazineomrani_manabetamin  where code_g=0", ClsFunction.DataType.DataTable)
+        Dim shart As String = " code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & " "
+        Dim dt As DataTable
+
+        dt = objDbfunctions.FunQry("select sum(mab_mosavab) from budje_pishnahadi_hazinejari where code_k='" & IIf(ComboBoxEx1.SelectedIndex = 0, "1", "2") & "' and " & shart, ClsFunction.DataType.DataTable)
+        TextBoxX4.Text = If(dt.Rows.Count > 0, Val(dt.Rows(0).Item(0).ToString).ToString, "")
+
+        dt = objDbfunctions.FunQry("select sum(mab_boje_m) from budje_pishnahadi_daramad where " & shart, ClsFunction.DataType.DataTable)
+        TextBoxX3.Text = If(dt.Rows.Count > 0, Val(dt.Rows(0).Item(0).ToString).ToString, "")
+
+        Dim mab_maliat As Double = 0, mab_bartar As Double = 0
+        Dim dtm As DataTable = objDbfunctions.FunQry(" select round(sum(MabMs*darsadmd)/100,0) as MabMsh, round(sum(MabMs*(100-darsadmd))/100,0) as MabMsd " &
+                " from  budje_masaref   where  ((Id>3 and Id<7) or Id=-2) and " & shart, ClsFunction.DataType.DataTable)
+        If dtm.Rows.Count > 0 Then
+            mab_maliat = Val(dtm.Rows(0).Item("MabMsh").ToString)
+            mab_bartar = Val(dtm.Rows(0).Item("MabMsd").ToString)
+        End If
+
+        dt = objDbfunctions.FunQry("select sum(mab_mosavab) from budje_pishnahadi_hazinejari where  code_k=1 and " & shart, ClsFunction.DataType.DataTable)
+        TextBoxX7.Text = If(dt.Rows.Count > 0, Val(dt.Rows(0).Item(0).ToString) + mab_maliat, mab_maliat)
+
+        dt = objDbfunctions.FunQry("select round(sum(mab_boje_m*sahm_jari_m)/100,0) from budje_pishnahadi_daramad where " & shart, ClsFunction.DataType.DataTable)
+        TextBoxX6.Text = If(dt.Rows.Count > 0, Val(dt.Rows(0).Item(0).ToString).ToString, "")
+
+        dt = objDbfunctions.FunQry("select sum(mab_mosavab) from budje_pishnahadi_hazinejari where  code_k<>1 and " & shart, ClsFunction.DataType.DataTable)
+        TextBoxX10.Text = If(dt.Rows.Count > 0, Val(dt.Rows(0).Item(0).ToString) + mab_bartar, mab_bartar)
+
+        TextBoxX9.Text = Val(Replace(TextBoxX3.Text, ",", "")) - Val(Replace(TextBoxX6.Text, ",", ""))
+        TextBoxX5.Text = Val(Replace(TextBoxX6.Text, ",", "")) - Val(Replace(TextBoxX7.Text, ",", ""))
+        TextBoxX8.Text = Val(Replace(TextBoxX9.Text, ",", "")) - Val(Replace(TextBoxX10.Text, ",", ""))
+        TextBoxX1.Text = Val(Replace(TextBoxX7.Text, ",", "")) + Val(Replace(TextBoxX10.Text, ",", ""))
+        TextBoxX2.Text = Val(Replace(TextBoxX3.Text, ",", "")) - Val(Replace(TextBoxX1.Text, ",", ""))
+
+        Try
+            If sabt_form = True Then
+                DataGridView1.CurrentRow.ReadOnly = True
+            Else
+                DataGridView1.CurrentRow.ReadOnly = False
+                DataGridView1.CurrentRow.Cells(0).ReadOnly = True
+                DataGridView1.CurrentRow.Cells(1).ReadOnly = True
+                DataGridView1.CurrentRow.Cells(2).ReadOnly = True
+                DataGridView1.CurrentRow.Cells(3).ReadOnly = True
+                If Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) <> 1 Then DataGridView1.CurrentRow.Cells(4).ReadOnly = True
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class

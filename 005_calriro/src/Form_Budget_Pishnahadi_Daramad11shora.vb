@@ -266,4 +266,96 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
         set_jammablag()
     End Sub
 
+    ''' <summary>
+    ''' Shows the proposed revenue lines of budje_pishnahadi_daramad_show for this unit and year (s1,
+    ''' s2 narrow them) with a last total row, in the column order mohasebe binds.
+    ''' </summary>
+    Private Sub dg_show()
+        Dim shart As String = " from budje_pishnahadi_daramad_show where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & s1 & s2 & " "
+        Dim sql As String = "select code_h_t2,ltrim(rtrim(name_t2)) as name_t2,mab_p_v_g_dore_gabl,mab_p_b_m_dore_gabl,mab_p_v_g_sa_mabna_baravord,mab_p_v_g_noh_mabna_baravord,sum_mab_p_v_g,mab_boje_p,sahm_jari,code_g,code_k,code_m,code_t,code_t2,'1' as noe " & shart &
+            " union select '','جمع',sum(mab_p_v_g_dore_gabl),sum(mab_p_b_m_dore_gabl),sum(mab_p_v_g_sa_mabna_baravord),sum(mab_p_v_g_noh_mabna_baravord),sum(sum_mab_p_v_g),sum(mab_boje_p),'0','0','0','0','0','0','2' as noe " & shart & " order by noe,code_h_t2"
+        Dim dt As DataTable = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
+        DataGridView1.DataSource = Nothing
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = dt
+        Dim names() As String = {"code_h_t2", "name_t2", "mab_p_v_g_dore_gabl", "mab_p_b_m_dore_gabl", "mab_p_v_g_sa_mabna_baravord", "mab_p_v_g_noh_mabna_baravord", "sum_mab_p_v_g", "mab_boje_p", "sahm_jari", "code_g", "code_k", "code_m", "code_t", "code_t2"}
+        For c As Integer = 0 To names.Length - 1
+            DataGridView1.Columns(c).DataPropertyName = names(c)
+        Next
+        If dt.Rows.Count > 0 Then
+            DataGridView1.Rows(DataGridView1.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightYellow
+        End If
+        Try
+            If jostajo = True Then
+                jostajo = False
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+            Else
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(2)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes grid row j (the amounts of columns 2 to 8, codes of columns 9 to 13) to its
+    ''' budje_pishnahadi_daramad line, inserting the line when the year has none. The total row
+    ''' (code_g 0) is skipped.
+    ''' </summary>
+    Private Sub sabt2(ByVal j As Integer)
+        If j < 0 Or j >= DataGridView1.Rows.Count Then Exit Sub
+        Dim r As DataGridViewRow = DataGridView1.Rows(j)
+        If Val(r.Cells(9).Value & "") < 1 Then Exit Sub
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        Dim kelid As String = " code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 "
+        cmd.CommandText = "if exists (select code_g from budje_pishnahadi_daramad where " & kelid & ") " &
+            " update budje_pishnahadi_daramad set DateSabt=@DateSabt, mab_p_v_g_dore_gabl=@m2, mab_p_b_m_dore_gabl=@m3, mab_p_v_g_sa_mabna_baravord=@m4, mab_p_v_g_noh_mabna_baravord=@m5, mab_boje_p=@m7, sahm_jari=@m8 where " & kelid &
+            " else insert into budje_pishnahadi_daramad(salmali,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy,DateSabt,mab_p_v_g_dore_gabl,mab_p_b_m_dore_gabl,mab_p_v_g_sa_mabna_baravord,mab_p_v_g_noh_mabna_baravord,mab_boje_p,sahm_jari) " &
+            " values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_a,@code_sh,@code_b,@code_da,@code_dy,@DateSabt,@m2,@m3,@m4,@m5,@m7,@m8)"
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_g", Val(r.Cells(9).Value & ""))
+        cmd.Parameters.AddWithValue("@code_k", Val(r.Cells(10).Value & ""))
+        cmd.Parameters.AddWithValue("@code_m", Val(r.Cells(11).Value & ""))
+        cmd.Parameters.AddWithValue("@code_t", Val(r.Cells(12).Value & ""))
+        cmd.Parameters.AddWithValue("@code_t2", Val(r.Cells(13).Value & ""))
+        cmd.Parameters.AddWithValue("@DateSabt", If(set_data.date_roze, ""))
+        For Each c As Integer In New Integer() {2, 3, 4, 5, 7, 8}
+            cmd.Parameters.AddWithValue("@m" & c, Val(Replace(r.Cells(c).Value & "", ",", "")))
+        Next
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes the current-expense shares (sahm_jari of each stage) of this year's revenue lines from
+    ''' the same lines of the previous fiscal year (code_sal_gabl), where that year has them.
+    ''' </summary>
+    Private Sub Updatedarsad99daramadOlde(ByVal salmali As String)
+        If code_sal_gabl < 1 Then Exit Sub
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "update budje_pishnahadi_daramad set sahm_jari=g.sahm_jari, sahm_jari_m=g.sahm_jari_m, sahm_jarie_motamem_p=g.sahm_jarie_motamem_p, sahm_jarie_motamem=g.sahm_jarie_motamem " &
+            " from budje_pishnahadi_daramad inner join budje_pishnahadi_daramad as g on g.code_a=budje_pishnahadi_daramad.code_a and g.code_sh=budje_pishnahadi_daramad.code_sh and g.code_b=budje_pishnahadi_daramad.code_b " &
+            " and g.code_da=budje_pishnahadi_daramad.code_da and g.code_dy=budje_pishnahadi_daramad.code_dy and g.code_g=budje_pishnahadi_daramad.code_g and g.code_k=budje_pishnahadi_daramad.code_k " &
+            " and g.code_m=budje_pishnahadi_daramad.code_m and g.code_t=budje_pishnahadi_daramad.code_t and g.code_t2=budje_pishnahadi_daramad.code_t2 and g.salmali=@salmali_gabl " &
+            " where budje_pishnahadi_daramad.salmali=@salmali and budje_pishnahadi_daramad.code_a=@code_a and budje_pishnahadi_daramad.code_sh=@code_sh and budje_pishnahadi_daramad.code_b=@code_b " &
+            " and budje_pishnahadi_daramad.code_da=@code_da and budje_pishnahadi_daramad.code_dy=@code_dy"
+        cmd.Parameters.AddWithValue("@salmali", Val(salmali))
+        cmd.Parameters.AddWithValue("@salmali_gabl", code_sal_gabl)
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.ExecuteNonQuery()
+    End Sub
 End Class
