@@ -450,7 +450,9 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazineomrani_manabetamin] (
     [mt_etabar_pishnahadi] numeric(18, 0) NULL,
     [p_mt_manbae_tamin] nvarchar(50) NULL,
     [p_mt_etabar_pishnahadi] numeric(18, 0) NULL DEFAULT ((0)),
-    [amalkardSalhagabl] nvarchar(50) NULL
+    [amalkardSalhagabl] nvarchar(50) NULL,
+    [amalkardSalgabl] nvarchar(50) NULL,
+    [etebarsalbad] nvarchar(50) NULL
 )
 GO
 
@@ -5997,7 +5999,9 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [mt_name_amaliat],
        CAST(NULL AS nvarchar(200)) AS [mt_name_vahed],
        CAST(NULL AS nvarchar(200)) AS [pi_name_amaliat],
-       CAST(NULL AS nvarchar(200)) AS [pi_name_vahed]
+       CAST(NULL AS nvarchar(200)) AS [pi_name_vahed],
+       CAST(NULL AS nvarchar(200)) AS [p_mt_name_amaliat],
+       CAST(NULL AS nvarchar(200)) AS [p_mt_name_vahed]
 FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
 GO
 

@@ -86,8 +86,9 @@ Partial Public Class ClsFunction
         Return Run(StrQuary, ObjResult, setconImage())
     End Function
 
-    ''' <summary>Runs a statement on the attachment database; True when it ran.</summary>
-    Function FunQryImageA(ByVal StrQry As String) As Boolean
+    ''' <summary>Runs a statement on the attachment database; True when it ran. ObjResult is taken
+    ''' for callers that pass FunQry's arguments; nothing is returned but success.</summary>
+    Function FunQryImageA(ByVal StrQry As String, Optional ByVal ObjResult As DataType = DataType.DataTable) As Boolean
         Return NonQry(StrQry, setconImage())
     End Function
 

@@ -85,4 +85,40 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora
     Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
 
+    ''' <summary>
+    ''' Writes grid row i (counts and amounts of columns 2 to 7, codes of columns 8 to 12) to its
+    ''' budje_pishnahadi_hazinejari line of this year, inserting the line when there is none. The
+    ''' total row (code_g 0) is skipped.
+    ''' </summary>
+    Private Sub sabt2(ByVal i As Integer)
+        If i < 0 Or i >= DataGridView1.Rows.Count Then Exit Sub
+        Dim r As DataGridViewRow = DataGridView1.Rows(i)
+        If Val(r.Cells(8).Value & "") < 1 Then Exit Sub
+        Dim kelid As String = " code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 "
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "if exists (select code_g from budje_pishnahadi_hazinejari where " & kelid & ") " &
+            " update budje_pishnahadi_hazinejari set DateSabt=@DateSabt, tadad_g_salmagabl=@m2, mab_g_salmagabl=@m3, tadad_mosavab_salgab=@m4, mab_mosavab_salgabl=@m5, tadad_pishnadi=@m6, mab_pishnadi=@m7 where " & kelid &
+            " else insert into budje_pishnahadi_hazinejari(salmali,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy,DateSabt,tadad_g_salmagabl,mab_g_salmagabl,tadad_mosavab_salgab,mab_mosavab_salgabl,tadad_pishnadi,mab_pishnadi) " &
+            " values(@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_a,@code_sh,@code_b,@code_da,@code_dy,@DateSabt,@m2,@m3,@m4,@m5,@m6,@m7)"
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_g", Val(r.Cells(8).Value & ""))
+        cmd.Parameters.AddWithValue("@code_k", Val(r.Cells(9).Value & ""))
+        cmd.Parameters.AddWithValue("@code_m", Val(r.Cells(10).Value & ""))
+        cmd.Parameters.AddWithValue("@code_t", Val(r.Cells(11).Value & ""))
+        cmd.Parameters.AddWithValue("@code_t2", Val(r.Cells(12).Value & ""))
+        cmd.Parameters.AddWithValue("@DateSabt", If(set_data.date_roze, ""))
+        For c As Integer = 2 To 7
+            cmd.Parameters.AddWithValue("@m" & c, Val(Replace(r.Cells(c).Value & "", ",", "")))
+        Next
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class

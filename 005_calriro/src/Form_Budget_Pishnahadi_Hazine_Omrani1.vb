@@ -228,4 +228,57 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         TabControl1.SelectedTab = TabItem1
     End Sub
 
+    ''' <summary>
+    ''' Runs sql with this year's, this organisation's and the chosen project's keys (code_g ..
+    ''' code_t2) as parameters.
+    ''' </summary>
+    Private Function dg_jadval(ByVal sql As String) As DataTable
+        Dim cmd As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
+        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        cmd.Parameters.AddWithValue("@code_g", code_g)
+        cmd.Parameters.AddWithValue("@code_k", code_k)
+        cmd.Parameters.AddWithValue("@code_m", code_m)
+        cmd.Parameters.AddWithValue("@code_t", code_t)
+        cmd.Parameters.AddWithValue("@code_t2", code_t2)
+        Dim dt As New DataTable
+        Using da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Const dg_kelid As String = " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 "
+
+    ''' <summary>
+    ''' Lists the operations of the chosen project for this stage (noe_filde) in DataGridView2:
+    ''' operation, unit, quantity, unit cost, total, and the operation and unit codes that the
+    ''' grid's click handlers read from cells 5 and 6.
+    ''' </summary>
+    Private Sub dg_show2()
+        Dim dt As DataTable = dg_jadval("select " & noe_filde & "name_amaliat, " & noe_filde & "name_vahed, isnull(" & noe_filde & "magdar,0), isnull(" & noe_filde & "hazinevahed,0), " &
+            " isnull(" & noe_filde & "magdar,0)*isnull(" & noe_filde & "hazinevahed,0), " & noe_filde & "amaliat, " & noe_filde & "vahed " &
+            " from budje_pishnahadi_hazineomrani_amaliatproge_show where " & noe_filde & "amaliat>0 and " & dg_kelid & " order by " & noe_filde & "amaliat")
+        DataGridView2.Rows.Clear()
+        For Each r As DataRow In dt.Rows
+            DataGridView2.Rows.Add(Trim(r(0).ToString), Trim(r(1).ToString), Val(r(2).ToString), Val(r(3).ToString), Val(r(4).ToString), r(5).ToString, r(6).ToString)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists the funding sources of the chosen project for this stage (noe_filde) in DataGridView1:
+    ''' source and proposed credit.
+    ''' </summary>
+    Private Sub dg_show1()
+        Dim dt As DataTable = dg_jadval("select " & noe_filde & "manbae_tamin, isnull(" & noe_filde & "etabar_pishnahadi,0) from budje_pishnahadi_hazineomrani_manabetamin " &
+            " where " & noe_filde & "manbae_tamin<>'' and " & dg_kelid)
+        DataGridView1.Rows.Clear()
+        For Each r As DataRow In dt.Rows
+            DataGridView1.Rows.Add(Trim(r(0).ToString), Val(r(1).ToString))
+        Next
+    End Sub
 End Class

@@ -55,4 +55,12 @@ Partial Public Class Form_Budget_Rep99
 
     End Sub
 
+    ''' <summary>
+    ''' Prints the budget form chosen in c2 for the stage in c1 through Form_Budget_Rep.ChapBodje;
+    ''' here c2 index 5 is the project form of the account picked in t1.
+    ''' </summary>
+    Private Sub print_asli()
+        If c1.SelectedIndex < 0 Or c2.SelectedIndex < 0 Then Exit Sub
+        Form_Budget_Rep.ChapBodje(c1.SelectedIndex, c2.SelectedIndex, c1.Text & " - " & c2.Text, 5, 1, noe_print, code_g, code_k, code_m, code_t, code_t2)
+    End Sub
 End Class

@@ -18,10 +18,10 @@ Partial Public Class Form_Budget_Tafrig
             If ShowMessage(1, "برخی اسناد ثبت نشده است ، آیا می خواهید ثبت شوند؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                 Form_sabt_asnad_koli.ShowDialog()
             Else
-                print_asli()
+                print_aslia()
             End If
         Else
-            print_asli()
+            print_aslia()
         End If
     End Sub
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click

@@ -48,4 +48,74 @@ Partial Public Class Form_Main_mali_a1
 
         End If
     End Sub
+
+    ''' <summary>
+    ''' City budgets (NoeMali 1) of 1400: while Soft_Version.EditeBodje is 0, rebuilds this year's
+    ''' current-expense lines (budje_pishnahadi_hazinejari) of the organisation as the sums of their
+    ''' dependent-group lines in budje_pishnahadi_hazinejariE, as the 1402-on rebuild in
+    ''' Form_Budget_Pishnahadi_Daramad99 does, then sets EditeBodje to 1. A year with no such lines is
+    ''' left as it is.
+    ''' </summary>
+    Sub setbodjeshahrdari1400()
+        If set_narmafzar.NoeMali <> 1 Or set_data.salmali <> 1400 Then Exit Sub
+        Dim dt As DataTable = objDbfunctions.FunQry("select count(*) from Soft_Version where EditeBodje=1", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 AndAlso Val(dt.Rows(0)(0).ToString) > 0 Then Exit Sub
+        Dim vahed As String = " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "if exists (select salmali from budje_pishnahadi_hazinejariE where " & vahed & ") begin " &
+            " delete budje_pishnahadi_hazinejari where " & vahed & "; " &
+            " insert into budje_pishnahadi_hazinejari select salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy,sum( tadad_g_salmagabl) as tadad_g_salmagabl, sum(mab_g_salmagabl) as mab_g_salmagabl,sum( tadad_mosavab_salgab) as tadad_mosavab_salgab, sum(mab_mosavab_salgabl)as mab_mosavab_salgabl, sum(tadad_pishnadi)as tadad_pishnadi,      sum(    mab_pishnadi)as mab_pishnadi, sum(tadad_mosavab) as tadad_mosavab, sum(mab_mosavab) as mab_mosavab, sum(tadad_motamem) as tadad_motamem,sum( mab_motamem)as mab_motamem, sum(tadad_motamem_p)as tadad_motamem_p,sum( mab_motamem_p) as mab_motamem_p, '' as DateSabt,0 as Mab1 ,0 as Mab2  FROM            budje_pishnahadi_hazinejariE where " & vahed &
+            "  group by salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy ; end " &
+            " update Soft_Version set EditeBodje=1 "
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' City budgets (NoeMali 1) of 1401: while Soft_Version.EditeBodje1401 is 0, rebuilds this year's
+    ''' current-expense lines (budje_pishnahadi_hazinejari) of the organisation as the sums of their
+    ''' dependent-group lines in budje_pishnahadi_hazinejariE, as the 1402-on rebuild in
+    ''' Form_Budget_Pishnahadi_Daramad99 does, then sets EditeBodje1401 to 1. A year with no such lines is
+    ''' left as it is.
+    ''' </summary>
+    Sub setbodjeshahrdari1401()
+        If set_narmafzar.NoeMali <> 1 Or set_data.salmali <> 1401 Then Exit Sub
+        Dim dt As DataTable = objDbfunctions.FunQry("select count(*) from Soft_Version where EditeBodje1401=1", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 AndAlso Val(dt.Rows(0)(0).ToString) > 0 Then Exit Sub
+        Dim vahed As String = " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "if exists (select salmali from budje_pishnahadi_hazinejariE where " & vahed & ") begin " &
+            " delete budje_pishnahadi_hazinejari where " & vahed & "; " &
+            " insert into budje_pishnahadi_hazinejari select salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy,sum( tadad_g_salmagabl) as tadad_g_salmagabl, sum(mab_g_salmagabl) as mab_g_salmagabl,sum( tadad_mosavab_salgab) as tadad_mosavab_salgab, sum(mab_mosavab_salgabl)as mab_mosavab_salgabl, sum(tadad_pishnadi)as tadad_pishnadi,      sum(    mab_pishnadi)as mab_pishnadi, sum(tadad_mosavab) as tadad_mosavab, sum(mab_mosavab) as mab_mosavab, sum(tadad_motamem) as tadad_motamem,sum( mab_motamem)as mab_motamem, sum(tadad_motamem_p)as tadad_motamem_p,sum( mab_motamem_p) as mab_motamem_p, '' as DateSabt,0 as Mab1 ,0 as Mab2  FROM            budje_pishnahadi_hazinejariE where " & vahed &
+            "  group by salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy ; end " &
+            " update Soft_Version set EditeBodje1401=1 "
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' Settings that follow the chosen accounting type: the revenue and expense groups of the
+    ''' budget (6 and 7 for villages, NoeMali 3; 7 and 8 otherwise), as the budget views use them.
+    ''' </summary>
+    Sub SetTanzimatMali()
+        If set_narmafzar.NoeMali = 3 Then
+            CodeGDaramad = 6
+            CodeGHazine = 7
+        Else
+            CodeGDaramad = 7
+            CodeGHazine = 8
+        End If
+    End Sub
 End Class

@@ -38,7 +38,7 @@ Partial Public Class Form_salmali
             End If
         End If
         If set_narmafzar.NoeMali = 1 Then
-            InsertCodingBodje("Sha" & sal, False, idsal)
+            InsertCoding("Sha" & sal, False, idsal)
             If set_narmafzar.NoeMali = 3 And sal = "1402" Then 'بودجه پیشنهادی اصلاح شود
                 'درآمد
                 'reset budje pishnahdi
@@ -624,9 +624,9 @@ Partial Public Class Form_salmali
                     If dt_salmali.Rows.Count > 0 Then
                         idsal = Val(dt_salmali.Rows(0).Item(0).ToString)
                         If noe = 1 Then
-                            InsertCodingBodje(sal, False, idsal)
+                            InsertCoding(sal, False, idsal)
                         Else
-                            InsertCodingBodje(sal.ToString & "B", False, idsal)
+                            InsertCoding(sal.ToString & "B", False, idsal)
                         End If
 
                         'budje pishnahdi reset

@@ -755,4 +755,98 @@ Partial Public Class Form_salmali
         End If
     End Sub
 
+    ''' <summary>
+    ''' Lists the fiscal years of the current organisation (set_data codes) in code order. Written
+    ''' from Miritor's Form_salmali, this form's twin.
+    ''' </summary>
+    Public Sub db_show()
+        Dim dt1 As DataTable = objDbfunctions.FunQry("SELECT * FROM sal_mali   where code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' order by code", ClsFunction.DataType.DataTable)
+        DataGridView1.AutoGenerateColumns = False
+        DataGridView1.DataSource = Nothing
+        DataGridView1.DataSource = dt1
+        DataGridView1.Columns(0).DataPropertyName = "code"
+        DataGridView1.Columns(1).DataPropertyName = "name"
+        DataGridView1.Columns(2).DataPropertyName = "shoro"
+        DataGridView1.Columns(3).DataPropertyName = "payan"
+        DataGridView1.Columns(4).DataPropertyName = "name_sal_gabl"
+    End Sub
+
+    ''' <summary>
+    ''' Next free year code of the organisation (1 when it has none).
+    ''' </summary>
+    Private Function max_code() As Integer
+        Dim dt As DataTable = objDbfunctions.FunQry("SELECT max(code) FROM sal_mali  where code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then Return CInt(Val(dt.Rows(0).Item(0).ToString)) + 1
+        Return 1
+    End Function
+
+    ''' <summary>
+    ''' Prepares the form for a new year: reloads the list, proposes the next code and the year after
+    ''' the latest end date (yyyy/01/01 to yyyy/12/30, or 12/29 when 12/30 is no date), and lists
+    ''' the earlier years in ComboBox1 with the latest selected.
+    ''' </summary>
+    Public Sub new1()
+        db_show()
+        TextBoxX1.Text = max_code()
+        TextBoxX2.Text = ""
+        Me.ActiveControl = TextBoxX1
+        TextBoxX1.SelectAll()
+        Try
+            DataGridView1.CurrentRow.Selected = False
+        Catch ex As Exception
+        End Try
+        Dim dtp As DataTable = objDbfunctions.FunQry("SELECT max(payan) FROM sal_mali  where code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' ", ClsFunction.DataType.DataTable)
+        If DataGridView1.Rows.Count > 0 AndAlso dtp.Rows.Count > 0 Then
+            Dim sal As Integer = CInt(Val(Mid(dtp.Rows(0).Item(0).ToString, 1, 4))) + 1
+            TextBoxX3.Text = sal & "/01/01"
+            If IsDate(shamsi_to_miliadi.tabdil(sal & "/12/30")) = True Then
+                TextBoxX4.Text = sal & "/12/30"
+            Else
+                TextBoxX4.Text = sal & "/12/29"
+            End If
+        Else
+            TextBoxX3.Text = ""
+            TextBoxX4.Text = ""
+        End If
+        TextBoxX3.Enabled = True
+        TextBoxX4.Enabled = True
+        Dim dtg As DataTable = objDbfunctions.FunQry("SELECT name,code from sal_mali   where payan  < '" & SqlText(Trim(TextBoxX3.Text)) & "' and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' order by code", ClsFunction.DataType.DataTable)
+        ComboBox1.Items.Clear()
+        For Each r As DataRow In dtg.Rows
+            ComboBox1.Items.Add(Trim(r.Item(0).ToString))
+        Next
+        If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
+        TextBoxX2.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' CheckBox1 ("all villages"): saves the year in TextBoxX2..TextBoxX4 for every registered
+    ''' village (dehyari.sabt = 1), each under its own next code, then returns to the village that
+    ''' was chosen and refreshes the list.
+    ''' </summary>
+    Private Sub SaveAll()
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق برای همه دهیاری ها ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> DialogResult.Yes Then Exit Sub
+        Dim a As String = set_data.code_a, sh As String = set_data.code_sh, b As String = set_data.code_b, da As String = set_data.code_da, dy As String = set_data.code_dy
+        Dim dt_deh As DataTable = objDbfunctions.FunQry("select code_a,code_sh,code_b,code_da,code_dy from dehyari where sabt='1' order by code_dy", ClsFunction.DataType.DataTable)
+        alldeh = True
+        Try
+            For Each r As DataRow In dt_deh.Rows
+                set_data.code_a = Trim(r("code_a").ToString)
+                set_data.code_sh = Trim(r("code_sh").ToString)
+                set_data.code_b = Trim(r("code_b").ToString)
+                set_data.code_da = Trim(r("code_da").ToString)
+                set_data.code_dy = Trim(r("code_dy").ToString)
+                TextBoxX1.Text = max_code()
+                Try
+                    sabt()
+                Catch ex As Exception
+                End Try
+            Next
+        Finally
+            alldeh = False
+            set_data.code_a = a : set_data.code_sh = sh : set_data.code_b = b : set_data.code_da = da : set_data.code_dy = dy
+        End Try
+        db_show()
+        new1()
+    End Sub
 End Class

@@ -324,4 +324,85 @@ Partial Public Class set_data
 
         Next ii
     End Sub
+
+    ''' <summary>
+    ''' Revenue shares of a new village year (1399 to 1401): the current-expense share of each
+    ''' stage (sahm_jari, sahm_jari_m, sahm_jarie_motamem_p, sahm_jarie_motamem) of every revenue line
+    ''' of year idSalmali that has none is taken from the same line of the year before sal, when
+    ''' the organisation has that year.
+    ''' </summary>
+    Public Shared Sub Updatedarsad99daramadNew(ByVal idSalmali As Integer, ByVal sal As Integer)
+        Dim cmd As New SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "declare @gabl int; " &
+            " select @gabl = max(code) from sal_mali where substring(shoro,1,4)=@sal_gabl and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy; " &
+            " update budje_pishnahadi_daramad set sahm_jari=g.sahm_jari, sahm_jari_m=g.sahm_jari_m, sahm_jarie_motamem_p=g.sahm_jarie_motamem_p, sahm_jarie_motamem=g.sahm_jarie_motamem " &
+            " from budje_pishnahadi_daramad inner join budje_pishnahadi_daramad as g on g.code_a=budje_pishnahadi_daramad.code_a and g.code_sh=budje_pishnahadi_daramad.code_sh and g.code_b=budje_pishnahadi_daramad.code_b " &
+            " and g.code_da=budje_pishnahadi_daramad.code_da and g.code_dy=budje_pishnahadi_daramad.code_dy and g.code_g=budje_pishnahadi_daramad.code_g and g.code_k=budje_pishnahadi_daramad.code_k " &
+            " and g.code_m=budje_pishnahadi_daramad.code_m and g.code_t=budje_pishnahadi_daramad.code_t and g.code_t2=budje_pishnahadi_daramad.code_t2 and g.salmali=@gabl " &
+            " where budje_pishnahadi_daramad.salmali=@salmali and isnull(budje_pishnahadi_daramad.sahm_jari,0)=0 and budje_pishnahadi_daramad.code_a=@code_a and budje_pishnahadi_daramad.code_sh=@code_sh " &
+            " and budje_pishnahadi_daramad.code_b=@code_b and budje_pishnahadi_daramad.code_da=@code_da and budje_pishnahadi_daramad.code_dy=@code_dy"
+        cmd.Parameters.AddWithValue("@salmali", idSalmali)
+        cmd.Parameters.AddWithValue("@sal_gabl", CStr(sal - 1))
+        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Memorandum accounts of legal documents: for the open year, when the memorandum ledgers 9-15
+    ''' and 9-16 exist but hold no "اسناد حقوقی" / "طرف اسناد حقوقی" sub-ledger (the names
+    ''' Form_salmali.InsertCodingKh7 renames), adds it under the next free code_m.
+    ''' </summary>
+    Public Shared Sub SetHesabAsnadHogogi()
+        Dim hesabha(,) As String = {{"15", "اسناد حقوقی"}, {"16", "طرف اسناد حقوقی"}}
+        For i As Integer = 0 To 1
+            Dim vahed As String = " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and code_g=9 and code_k=@code_k "
+            Dim cmd As New SqlCommand("select (select count(*) from kol_hasab where " & vahed & "), " &
+                " (select count(*) from moein_hasab where " & vahed & " and (name_m=@name or name_m like @name2)), " &
+                " (select isnull(max(code_m),0)+1 from moein_hasab where " & vahed & ")", ClsFunction.setcon())
+            cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
+            cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
+            cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+            cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
+            cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
+            cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+            cmd.Parameters.AddWithValue("@code_k", CInt(hesabha(i, 0)))
+            cmd.Parameters.AddWithValue("@name", hesabha(i, 1))
+            cmd.Parameters.AddWithValue("@name2", "%حقوق%")
+            Dim dt As New DataTable
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+            If Val(dt.Rows(0)(0).ToString) < 1 Or Val(dt.Rows(0)(1).ToString) > 0 Then Continue For
+            Dim code_m As Integer = CInt(Val(dt.Rows(0)(2).ToString))
+            Dim code_h As String
+            Using f As New Form_tarif_hasab
+                code_h = Trim(f.code_hasab(9, CInt(hesabha(i, 0)), code_m, 0, 0))
+            End Using
+            Dim ins As New SqlCommand("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje,DateSabt) " &
+                " values(@salmali,9,@code_k,@code_m,@name,N'بدون ماهیت',0,@code_h,'',@code_a,@code_sh,@code_b,@code_da,@code_dy,'',@DateSabt)", ClsFunction.setcon())
+            ins.Parameters.AddWithValue("@salmali", Val(id_salmali))
+            ins.Parameters.AddWithValue("@code_k", CInt(hesabha(i, 0)))
+            ins.Parameters.AddWithValue("@code_m", code_m)
+            ins.Parameters.AddWithValue("@name", hesabha(i, 1))
+            ins.Parameters.AddWithValue("@code_h", code_h)
+            ins.Parameters.AddWithValue("@code_a", If(code_a, ""))
+            ins.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+            ins.Parameters.AddWithValue("@code_b", If(code_b, ""))
+            ins.Parameters.AddWithValue("@code_da", If(code_da, ""))
+            ins.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+            ins.Parameters.AddWithValue("@DateSabt", If(date_roze, ""))
+            Try
+                ins.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
 End Class
