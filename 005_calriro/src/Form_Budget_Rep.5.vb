@@ -78,7 +78,7 @@ Partial Public Class Form_Budget_Rep
         Dim jari() As String = {"mab_pishnadi", "mab_mosavab", "mab_motamem_p", "mab_motamem", "mab_pishnadi"}
         Dim omrani() As String = {"pi_", "ms_", "p_mt_", "mt_", "pi_"}
         If marhale < 0 Or marhale > 4 Then marhale = 0
-        Dim z As String = IIf(marhale = 4, "0", CStr(zarib)).ToString
+        Dim z As String = If(marhale = 4, "0", zarib.ToString(System.Globalization.CultureInfo.InvariantCulture))
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = ClsFunction.setcon()
         Dim vahed As String = " code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali "
