@@ -6,7 +6,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class Form_Daftare_Hesab
     Inherits System.Windows.Forms.Form
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         If Trim(TextBoxX2.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Else

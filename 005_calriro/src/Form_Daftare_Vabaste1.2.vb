@@ -13,7 +13,7 @@ Partial Public Class Form_Daftare_Vabaste1
     ''' values and nomayash runs once per matching block. An exception such as a grid with no
     ''' current row ends the outer Try silently, and every block after it is skipped.
     ''' </summary>
-    Private Sub Form_Daftare_Kol_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Daftare_Kol_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' noe and reset() must come first so nothing left over from the previous opening survives
         ' into this one.
         noe = 0

@@ -300,7 +300,7 @@ Partial Public Class Form_Daftare_Vabaste1
 
         End If
     End Sub
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
 
 
         Dim dt_bast As New DataTable

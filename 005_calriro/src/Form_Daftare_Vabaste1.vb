@@ -17,7 +17,7 @@ Partial Public Class Form_Daftare_Vabaste1
         TextBox8.Text = Format(CDec(Replace(TextBox8.Text, ",", "")), "###,###,###,###,###,###,###,###")
         TextBox8.SelectionStart = Len(TextBox8.Text)
     End Sub
-    Private Sub Form_Daftare_Vabaste_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Daftare_Vabaste_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F9 Then
             nomayash()
         End If
