@@ -1,0 +1,22 @@
+Option Compare Text
+
+Partial Public Class Form_DaramadTax
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The button beside the voucher number (t4) opens that accounting voucher, as
+    ''' Form_soratvazyat's ButtonX1 does.
+    ''' </summary>
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
+        If Val(t4.Text) > 0 Then
+            If Not Form_sanad_ha1a.Visible Then Form_sanad_ha1a.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>Place of receipt: Up goes back to the date, Enter/Down on to the buyer (TextBoxX4).</summary>
+    Private Sub TIdBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TIdBank.KeyDown
+        If e.KeyCode = Keys.Up Then TextBox2.Focus()
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBoxX4.Focus()
+    End Sub
+
+End Class
