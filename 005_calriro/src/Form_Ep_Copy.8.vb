@@ -114,7 +114,7 @@ Partial Public Class Form_Ep_Copy
 
 
     End Sub
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         shoro()
     End Sub
     ''' <summary>

@@ -32,7 +32,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
 
     End Sub
 
-    Private Sub TA1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TA1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TA1.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             TA3.Focus()
@@ -52,7 +52,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
     ''' <summary>
     ''' Up goes back to TA1 and Enter moves on to ButtonX3.
     ''' </summary>
-    Private Sub TA3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TA3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TA3.KeyDown
 
         If e.KeyCode = Keys.Up Then
             TA1.Focus()

@@ -16,7 +16,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
     ''' tables. Each statement is built with its WHERE clause on the old values, so running the same
     ''' change again finds no rows left to move.
     ''' </summary>
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
 
 
         ' Trim makes a box that holds only spaces count as empty. Only the code boxes TA1 and TA3

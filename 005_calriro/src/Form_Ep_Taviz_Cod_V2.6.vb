@@ -13,7 +13,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
     ''' <summary>
     ''' Ignores sender and e, so every tab switch calls reset, whichever tab was chosen.
     ''' </summary>
-    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs)
+    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
         reset()
     End Sub
 
