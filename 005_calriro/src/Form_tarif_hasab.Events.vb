@@ -116,6 +116,14 @@ Partial Public Class Form_tarif_hasab
         If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then FocusList()
     End Sub
 
+    ''' <summary>Code or name search: entering one box empties the other, as in Form_tarif_hasab_Vabaste.</summary>
+    Private Sub TextBoxX5_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX5.Enter
+        TextBoxX6.Clear()
+    End Sub
+    Private Sub TextBoxX6_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX6.Enter
+        TextBoxX5.Clear()
+    End Sub
+
     Private Sub FocusList()
         Dim grid As DataGridView = Nothing
         Select Case TabControl1.SelectedTab.Name
