@@ -71,12 +71,10 @@ Partial Public Class Form_Daftare_Vabaste1
         e.KeyChar = Chr(0)
     End Sub
 
-    ''' <summary>Delete puts the combo back to its first item; F9 shows, F6 prints.</summary>
+    ''' <summary>Delete puts the combo back to its first item (F9 and F6 reach the form's KeyDown, KeyPreview being on).</summary>
     Private Sub ComboBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyUp, ComboBox2.KeyUp, ComboBox3.KeyUp
         Dim cb As ComboBox = DirectCast(sender, ComboBox)
         If e.KeyCode = Keys.Delete And cb.Items.Count > 0 Then cb.Text = Trim(cb.Items(0).ToString)
-        If e.KeyCode = Keys.F9 Then nomayash()
-        If e.KeyCode = Keys.F6 Then PrintToolStripButton.PerformClick()
     End Sub
 
     Private Sub TextBox5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox5.KeyDown
