@@ -162,4 +162,12 @@ Partial Public Class Form_Daftare_Tafsili
         Return True
     End Function
 
+    ''' <summary>The detail ledger's help page, the one Form_Show_Dafater opens for this form.</summary>
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
+        Try
+            Process.Start(buffer & "\helpSh\Help_Shahrdari_files\Page582.htm")
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class
