@@ -23,6 +23,8 @@ Partial Public Class Form_Daftare_Tafsili
     ''' <summary>Code and name from cells 0 and 1, g/k/m/t from gCell on, t2 from t2Cell.</summary>
     Private Sub FromTaraz(ByVal grid As DataGridView, ByVal gCell As Integer, ByVal t2Cell As Integer)
         If grid.CurrentRow Is Nothing Then Exit Sub
+        ' The level is chosen first: changing it empties the account fields.
+        ComboBox4.SelectedIndex = If(Val(grid.CurrentRow.Cells(t2Cell).Value.ToString) > 0, 1, 0)
         TextBox5.Text = Trim(grid.CurrentRow.Cells(0).Value.ToString)
         TextBox6.Text = Trim(grid.CurrentRow.Cells(1).Value.ToString)
         g = Val(grid.CurrentRow.Cells(gCell).Value.ToString)
@@ -30,7 +32,6 @@ Partial Public Class Form_Daftare_Tafsili
         m = Val(grid.CurrentRow.Cells(gCell + 2).Value.ToString)
         t = Val(grid.CurrentRow.Cells(gCell + 3).Value.ToString)
         t2 = Val(grid.CurrentRow.Cells(t2Cell).Value.ToString)
-        If t2 > 0 Then ComboBox4.SelectedIndex = 1
         nomayash()
     End Sub
 
