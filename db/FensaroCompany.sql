@@ -666,6 +666,52 @@ CREATE TABLE [dbo].[daramad_daramad] (
 )
 GO
 
+CREATE TABLE [dbo].[darkhast1] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [date] char(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [sanad] nvarchar(20) NULL,
+    [falag] char(1) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[darkhast2] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [Noe] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_mh] nvarchar(50) NULL,
+    [mab] numeric(15, 0) NULL DEFAULT ((0)),
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [code_gb] int NULL DEFAULT ((0)),
+    [code_kb] int NULL DEFAULT ((0)),
+    [code_mb] int NULL DEFAULT ((0)),
+    [code_tb] int NULL DEFAULT ((0)),
+    [code_t2b] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[daryaft1] (
     [salmali] int NULL,
     [code_d] int NULL,
@@ -849,7 +895,8 @@ CREATE TABLE [dbo].[daryaft3] (
     [mablag_nagd] int NULL,
     [sh_phish] nvarchar(50) NULL,
     [date_fish] nvarchar(10) NULL,
-    [babat] nvarchar(50) NULL
+    [babat] nvarchar(50) NULL,
+    [id] int IDENTITY(1,1) NOT NULL
 )
 GO
 
@@ -3678,7 +3725,23 @@ CREATE TABLE [dbo].[pardakht1] (
     [code_dar] nvarchar(50) NULL,
     [code_pay] nvarchar(50) NULL,
     [vagh] nvarchar(50) NULL,
-    [sh_fish] nvarchar(50) NULL
+    [sh_fish] nvarchar(50) NULL,
+    [date_fish] nvarchar(10) NULL,
+    [nagde] nvarchar(50) NULL,
+    [sh_phish] nvarchar(50) NULL,
+    [code_g_daryaftkonande] nvarchar(50) NULL,
+    [code_k_daryaftkonande] nvarchar(50) NULL,
+    [code_m_daryaftkonande] nvarchar(50) NULL,
+    [code_t_daryaftkonande] nvarchar(50) NULL,
+    [code_t2_daryaftkonande] nvarchar(50) NULL,
+    [code_gv_daryaftkonande] nvarchar(50) NULL,
+    [code_zv_daryaftkonande] nvarchar(50) NULL,
+    [code_g_daramad] nvarchar(50) NULL,
+    [code_k_daramad] nvarchar(50) NULL,
+    [code_m_daramad] nvarchar(50) NULL,
+    [code_t_daramad] nvarchar(50) NULL,
+    [code_t2_daramad] nvarchar(50) NULL,
+    [code_zv_daramad] int NULL
 )
 GO
 
@@ -4311,7 +4374,7 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [mv2] int NULL,
     [mv3] int NULL,
     [IdSanad] int NULL DEFAULT ((0)),
-    [id] nvarchar(50) IDENTITY(1,1) NOT NULL,
+    [id] int IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0))
@@ -4523,7 +4586,63 @@ CREATE TABLE [dbo].[soratVazyat2] (
     [Entekhab] bit NULL DEFAULT ((0)),
     [RSanad] int NULL DEFAULT ((0)),
     [code_ssanad] int NULL DEFAULT ((0)),
-    [mab_bes] numeric(18, 0) NULL DEFAULT ((0))
+    [mab_bes] numeric(18, 0) NULL DEFAULT ((0)),
+    [noe_hesab] nvarchar(50) NULL,
+    [darsad] float NULL DEFAULT ((0)),
+    [tozih] nvarchar(500) NULL,
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0))
+)
+GO
+
+-- Allocations (Form_Kh_Takhsis1): header and lines.
+CREATE TABLE [dbo].[Takhsis1] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [Mah] int NULL,
+    [date] nvarchar(10) NULL,
+    [sharh] nvarchar(500) NULL,
+    [sanad] int NULL DEFAULT ((0)),
+    [falag] nvarchar(50) NULL DEFAULT ('0'),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Takhsis2] (
+    [salmali] int NULL,
+    [code_d] int NULL,
+    [r] int NULL,
+    [Noe] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_mh] int NULL DEFAULT ((0)),
+    [name_hh] nvarchar(500) NULL,
+    [mab1] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab2] numeric(18, 0) NULL DEFAULT ((0)),
+    [code_g] int NULL DEFAULT ((0)),
+    [code_k] int NULL DEFAULT ((0)),
+    [code_m] int NULL DEFAULT ((0)),
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [code_goroh] int NULL DEFAULT ((0)),
+    [code_zirgoroh] int NULL DEFAULT ((0)),
+    [code_m1] int NULL DEFAULT ((0)),
+    [code_m2] int NULL DEFAULT ((0)),
+    [code_m3] int NULL DEFAULT ((0)),
+    [code_gb] int NULL DEFAULT ((0)),
+    [code_kb] int NULL DEFAULT ((0)),
+    [code_mb] int NULL DEFAULT ((0)),
+    [code_tb] int NULL DEFAULT ((0)),
+    [code_t2b] int NULL DEFAULT ((0)),
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -5383,6 +5502,17 @@ GO
 CREATE TABLE [dbo].[daftar_atabarat] (
     [code_s] smallint NULL,
     [r] smallint NULL,
+    [date_s] nvarchar(10) NULL,
+    [sharh_articl] nvarchar(500) NULL,
+    [bodje] numeric(18, 0) NULL,
+    [amalkard] numeric(18, 0) NULL,
+    [mande] numeric(18, 0) NULL,
+    [darsad] numeric(18, 2) NULL,
+    [code_g] smallint NULL,
+    [code_k] smallint NULL,
+    [code_m] smallint NULL,
+    [code_t] smallint NULL,
+    [code_t2] smallint NULL,
     [sabt_m] bit NULL,
     [salmali] int NULL,
     [code_a] char(10) NULL,
@@ -6173,16 +6303,16 @@ GO
 
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [gofl],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[gofl] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_groh_vabaste] AS b
 GO
 
 CREATE VIEW [dbo].[ertabat_zirgroh_vabaste_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [gofl],
-       CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_m] FROM dbo.[boje_jam] AS x WHERE x.[code_m] = b.[code_m] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
+       (SELECT TOP (1) x.[gofl] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_m] = b.[code_zirgroh] AND x.[code_groh] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [gofl],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_groh],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_m] = b.[code_zirgroh] AND x.[code_groh] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_m]
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
@@ -6536,31 +6666,15 @@ GO
 
 CREATE VIEW [dbo].[pardakht1_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_g_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_g_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_gv_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
        CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
        CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_k_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_k_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_m_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_m_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_t2_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_t2_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_t_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_t_daryaftkonande],
-       CAST(NULL AS int) AS [code_zv_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(10)) AS [date_fish],
        CAST(NULL AS nvarchar(50)) AS [kolbadahi],
-       CAST(NULL AS nvarchar(50)) AS [nagde],
        CAST(NULL AS nvarchar(200)) AS [name_daramad],
        CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
        CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
        CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [sh_phish],
        CAST(NULL AS nvarchar(50)) AS [sh_phish1],
        CAST(NULL AS nvarchar(50)) AS [shomare_parvand1],
        CAST(NULL AS nvarchar(50)) AS [tasgit]
