@@ -24,6 +24,7 @@ PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
 008_NomayeshRalrator/src/NomayeshRalrator.vbproj
 009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
 003_SelbeTo/src/SelbeTo.vbproj
+005_calriro/src/calriro.vbproj
 007_Miritor/src/Miritor.vbproj
 002_Bravara/src/Bravara.csproj"
 
