@@ -104,19 +104,19 @@ Partial Public Class Frm_KososoiyatAvamel
         End Try
         If SaveToolStripButton.Enabled = True And e.KeyCode = Keys.F1 Then
             ' Noe tells F1_Frm_Entekhab which list to show: 1 for columns 3, 5 and 7; 2 for column
-            ' 8 when Combobox_chekad1 is at index 0; and 3 or 4 for column 8 depending on the row
+            ' 8 when Combobox_fensaro1 is at index 0; and 3 or 4 for column 8 depending on the row
             ' type in column 1.
             If (DataGridView1.CurrentColumn.Index = 3 Or DataGridView1.CurrentColumn.Index = 5 Or DataGridView1.CurrentColumn.Index = 7) And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit Then
                 F1_Frm_Entekhab.Noe = 1
                 F1_Frm_Entekhab.ShowDialog()
                 endedite()
                 Exit Sub
-            ElseIf DataGridView1.CurrentColumn.Index = 8 And Combobox_chekad1.SelectedIndex = 0 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit Then
+            ElseIf DataGridView1.CurrentColumn.Index = 8 And Combobox_fensaro1.SelectedIndex = 0 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit Then
                 F1_Frm_Entekhab.Noe = 2
                 F1_Frm_Entekhab.ShowDialog()
                 endedite()
                 Exit Sub
-            ElseIf DataGridView1.CurrentColumn.Index = 8 And Combobox_chekad1.SelectedIndex <> 0 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit Then
+            ElseIf DataGridView1.CurrentColumn.Index = 8 And Combobox_fensaro1.SelectedIndex <> 0 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit Then
                 If DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim = "حکمی" Then
                     F1_Frm_Entekhab.Noe = 3
                     F1_Frm_Entekhab.ShowDialog()
@@ -146,9 +146,9 @@ Partial Public Class Frm_KososoiyatAvamel
                 ' only navigation.
                 e.Handled = True
                 If DataGridView1.CurrentColumn.Index <> 17 Then
-                    ' With Combobox_chekad1 at index 0, Enter on column 8 goes straight to column
+                    ' With Combobox_fensaro1 at index 0, Enter on column 8 goes straight to column
                     ' 2 of the next row and skips columns 9 to 17.
-                    If Combobox_chekad1.SelectedIndex = 0 And DataGridView1.CurrentColumn.Index = 8 Then
+                    If Combobox_fensaro1.SelectedIndex = 0 And DataGridView1.CurrentColumn.Index = 8 Then
                         DataGridView1.Row = DataGridView1.Row + 1
                         DataGridView1.CurrentColumn = DataGridView1.RootTable.Columns(2)
                     Else
@@ -177,11 +177,11 @@ Partial Public Class Frm_KososoiyatAvamel
                         F1_Frm_Entekhab.ShowDialog()
                         endedite()
                         Exit Sub
-                    ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_chekad1.SelectedIndex = 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
+                    ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_fensaro1.SelectedIndex = 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
                         F1_Frm_Entekhab.Noe = 2
                         F1_Frm_Entekhab.ShowDialog()
                         Exit Sub
-                    ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_chekad1.SelectedIndex <> 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
+                    ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_fensaro1.SelectedIndex <> 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
                         If DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim = "حکمی" Then
                             F1_Frm_Entekhab.Noe = 3
                             F1_Frm_Entekhab.ShowDialog()

@@ -41,7 +41,7 @@ Partial Public Class Frm_KososoiyatAvamel
     ''' Resets the screen to a fresh, non-editing state each time it is shown, so nothing from an
     ''' earlier visit carries over.
     ''' </summary>
-    Private Sub Frm_ItemMahmol_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Frm_ItemMahmol_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try
             DataGridView1.DataSource = Nothing
         Catch ex As Exception
@@ -58,7 +58,7 @@ Partial Public Class Frm_KososoiyatAvamel
         ' index 6.
         c1.SelectedIndex = CInt(Val(Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 6, 2)) - 1)
 
-        Combobox_chekad1.SelectedIndex = 0
+        Combobox_fensaro1.SelectedIndex = 0
 
         te1.Focus()
         tn.Clear()
@@ -68,7 +68,7 @@ Partial Public Class Frm_KososoiyatAvamel
         ' te1 being enabled is the flag FormClosing reads, so it must be re-enabled here or the
         ' form could not be closed.
         te1.Enabled = True
-        Combobox_chekad1.Enabled = True
+        Combobox_fensaro1.Enabled = True
 
         DataGridView1.RootTable.FilterCondition = Nothing
         ' Any failure here is swallowed, so a grid with fewer columns leaves the remaining filter
@@ -103,7 +103,7 @@ Partial Public Class Frm_KososoiyatAvamel
 
     End Sub
 
-    Private Sub Frm_ItemMahmol_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Frm_ItemMahmol_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A disabled te1 means an edit is still open; closing is cancelled until it is saved.
         If te1.Enabled = False Then
             e.Cancel = True
