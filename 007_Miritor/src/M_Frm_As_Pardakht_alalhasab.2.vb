@@ -15,12 +15,12 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         ' The "#" pattern renders zero as an empty string, for example 1234567 becomes
         ' "1,234,567". Setting Text inside its own TextChanged runs this handler again until the
         ' text stops changing.
-        t8.Text = Format(CDec(Replace(t8.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        t8.Text = Format(Val(Replace(t8.Text, ",", "")), "###,###,###,###,###,###,###,###")
         ' Reformatting moves the caret, so it is put back at the end.
         t8.SelectionStart = Len(t8.Text)
 
         ' A positive amount locks t4, t6 and c1 because they make up the voucher key in noe_atf.
-        If CDec((Replace(t8.Text, ",", ""))) > 0 Then
+        If Val(Replace(t8.Text, ",", "")) > 0 Then
             t4.Enabled = False
             t6.Enabled = False
             c1.Enabled = False
@@ -33,7 +33,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         ' Navigation is locked by the amount only while t3 is zero. Once t3 holds a voucher, t3's
         ' handler owns these controls.
         If Val(t3.Text) = 0 Then
-            If CDec((Replace(t8.Text, ",", ""))) > 0 Then
+            If Val(Replace(t8.Text, ",", "")) > 0 Then
                 t1.Enabled = False
                 ToolStripButton15.Enabled = False
                 BindingNavigatorMoveFirstItem.Enabled = False
@@ -226,7 +226,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             ToolStripButton11.Enabled = False
 
 
-            If CDec((Replace(t8.Text, ",", ""))) > 0 Then
+            If Val(Replace(t8.Text, ",", "")) > 0 Then
                 t1.Enabled = False
                 ToolStripButton15.Enabled = False
                 BindingNavigatorMoveFirstItem.Enabled = False

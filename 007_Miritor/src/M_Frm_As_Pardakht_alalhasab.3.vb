@@ -24,7 +24,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             ShowMessage(1, "تاریخ در محدوده سال مالی نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, , )
             Call t2.Focus() : Exit Sub
         End If
-        If CDec(Replace(t8.Text, ",", "")) = 0 Then
+        If Val(Replace(t8.Text, ",", "")) = 0 Then
             ShowMessage(1, "پرسنل مورد نظر انتخاب نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, , )
             Exit Sub
         End If
