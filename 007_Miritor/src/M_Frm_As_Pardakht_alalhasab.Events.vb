@@ -9,7 +9,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         t3.Visible = (set_narmafzar.NoeMali <> 0)
         ButtonX5.Visible = (set_narmafzar.NoeMali <> 0)
         Dim samat As DataTable = objDbfunctions.FunQry(" select * from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-        If samat.Rows.Count > 0 Then ToolStripButton1.Enabled = CBool(samat.Rows(0)(11))
+        If samat.Rows.Count > 0 AndAlso Not IsDBNull(samat.Rows(0)(11)) Then ToolStripButton1.Enabled = CBool(samat.Rows(0)(11))
         reset()
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         End If
         If c2.SelectedIndex = 0 And Val(t3.Text) <= 0 Then
             Dim tabl As DataTable = objDbfunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
-            If tabl.Rows.Count > 0 Then control_shomare_chek = CBool(tabl.Rows(0).Item(0))
+            If tabl.Rows.Count > 0 AndAlso Not IsDBNull(tabl.Rows(0).Item(0)) Then control_shomare_chek = CBool(tabl.Rows(0).Item(0))
             t11.Enabled = True
             t12.Enabled = True
             t15.Enabled = True
