@@ -33,6 +33,16 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         If Trim(t8.Text) = "" Then t8.Text = "0"
     End Sub
 
+    ''' <summary>
+    ''' The from-year box and from-month list the designer makes (TextboxX_chekadAll1, Combobox_chekad1)
+    ''' are the ones the code names TextboxX_fensaroAll1 and Combobox_fensaro1 (set_sabt, ButtonX6, the save).
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        TextboxX_fensaroAll1 = TextboxX_chekadAll1
+        Combobox_fensaro1 = Combobox_chekad1
+        MyBase.OnLoad(e)
+    End Sub
+
     ''' <summary>Moves to the payment whose code the aggregate gives (none: the current one stays).</summary>
     Private Sub MoveTo(ByVal aggregate As String, ByVal condition As String)
         Dim cmd As SqlCommand = ScopedCommand("select " & aggregate & "(code) from p_As_Pardakht_Hogog_sarbarg where " & HeaderScope & condition)
