@@ -98,8 +98,8 @@ Partial Public Class Frm_EP_Company1
         Dim dt As DataTable = TryCast(DataGridView1.DataSource, DataTable)
         If dt Is Nothing Then Exit Sub
         Dim parts As New List(Of String)
-        If Trim(t7.Text) <> "" Then parts.Add("name like '%" & LikeText(Trim(t7.Text)) & "%'")
-        If Trim(t8.Text) <> "" Then parts.Add("database_name like '%" & LikeText(Trim(t8.Text)) & "%'")
+        If Trim(t7.Text) <> "" AndAlso dt.Columns.Contains("name") Then parts.Add("name like '%" & LikeText(Trim(t7.Text)) & "%'")
+        If Trim(t8.Text) <> "" AndAlso dt.Columns.Contains("database_name") Then parts.Add("database_name like '%" & LikeText(Trim(t8.Text)) & "%'")
         dt.DefaultView.RowFilter = String.Join(" and ", parts.ToArray)
     End Sub
 
