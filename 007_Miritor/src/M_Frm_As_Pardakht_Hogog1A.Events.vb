@@ -197,3 +197,45 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         order(i).Focus()
     End Sub
 End Class
+
+Partial Public Class M_Frm_As_Pardakht_Hogog1A
+
+    ''' <summary>
+    ''' "چاپ فیش پرداختی": one line for each item paid to each person in this payment, with the
+    ''' person's account number, as M_Frm_As_Pardakht_Hogog1 prints it (its items and labels).
+    ''' </summary>
+    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
+        Dim items(,) As String = {{"mabalg_joze", "سایر مزایا"}, {"azafekari", "اضافه کاری"}, {"mamoriat", "حق ماموریت"}, {"jime", "جمعه و تعطیلات"}, {"eidi", "عیدی و پاداش"}, {"sepordeBarhogog", "سپرده بر حقوق"}, {"refahi", "رفاهی"}}
+        Dim parts As New List(Of String)
+        For i As Integer = 0 To items.GetLength(0) - 1
+            parts.Add("select code_p, '' as name_p, '' as codemeli, '' as shheshab, @l" & i & " as mazaya, " & items(i, 0) & " as mab, code_a, code_sh, code_b, code_da, code_dy, '' as shhesab from p_As_Pardakht_Hogog where " & items(i, 0) & ">0 and code=@code and " & HeaderScope)
+        Next
+        Dim cmd As SqlCommand = ScopedCommand(String.Join(" union ", parts.ToArray))
+        cmd.Parameters.AddWithValue("@code", Val(t1.Text))
+        For i As Integer = 0 To items.GetLength(0) - 1
+            cmd.Parameters.AddWithValue("@l" & i, items(i, 1))
+        Next
+        Dim dt_p As DataTable = ScopedTable(cmd)
+        ' The account in force at the start of the paid month.
+        Dim start As String = Trim(t6.Text) & "/" & set_mah(c1.SelectedIndex + 1) & "/01"
+        For Each r As DataRow In dt_p.Rows
+            Dim acc As SqlCommand = ScopedCommand("select top 1 shomare_hesab from p_ep_Bank where NoeHesab=N'حساب شخص' and code_p=@code_p and tarikh_ejra<=@start and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by tarikh_ejra desc")
+            acc.Parameters.AddWithValue("@code_p", Trim(r("code_p").ToString))
+            acc.Parameters.AddWithValue("@start", start)
+            r("shhesab") = Trim(acc.ExecuteScalar() & "")
+        Next
+        Dim rep As New rep_fish_hogogPay
+        rep_set.seting(rep)
+        rep.SetDataSource(dt_p)
+        rep.SetParameterValue("sal", Trim(t6.Text))
+        rep.SetParameterValue("mah", Trim(set_name_mah(c1.SelectedIndex + 1)))
+        If set_narmafzar.NoeMali = 3 Then
+            rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+        Else
+            rep.SetParameterValue("shercat", Trim(name_shercat))
+        End If
+        rep.SetParameterValue("tarikh", tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
+        Form_gozaresh.ShowDialog()
+    End Sub
+End Class
