@@ -200,11 +200,21 @@ End Class
 
 Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
+    ''' <summary>"چاپ فیش پرداختی" and its format 1 (rep_fish_hogogPay), as in M_Frm_As_Pardakht_Hogog1.</summary>
+    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click, فرمت1ToolStripMenuItem1.Click
+        PrintSlips(New rep_fish_hogogPay)
+    End Sub
+
+    ''' <summary>The payment slips in format 2 (rep_fish_hogogPay2).</summary>
+    Private Sub فرمت2ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles فرمت2ToolStripMenuItem1.Click
+        PrintSlips(New rep_fish_hogogPay2)
+    End Sub
+
     ''' <summary>
-    ''' "چاپ فیش پرداختی": one line for each item paid to each person in this payment, with the
-    ''' person's account number, as M_Frm_As_Pardakht_Hogog1 prints it (its items and labels).
+    ''' One line for each item paid to each person in this payment, with the person's account
+    ''' number, as M_Frm_As_Pardakht_Hogog1 prints its slips (its items and labels).
     ''' </summary>
-    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
+    Private Sub PrintSlips(ByVal rep As CrystalDecisions.CrystalReports.Engine.ReportDocument)
         Dim items(,) As String = {{"mabalg_joze", "سایر مزایا"}, {"azafekari", "اضافه کاری"}, {"mamoriat", "حق ماموریت"}, {"jime", "جمعه و تعطیلات"}, {"eidi", "عیدی و پاداش"}, {"sepordeBarhogog", "سپرده بر حقوق"}, {"refahi", "رفاهی"}}
         Dim parts As New List(Of String)
         For i As Integer = 0 To items.GetLength(0) - 1
@@ -224,7 +234,6 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             acc.Parameters.AddWithValue("@start", start)
             r("shhesab") = Trim(acc.ExecuteScalar() & "")
         Next
-        Dim rep As New rep_fish_hogogPay
         rep_set.seting(rep)
         rep.SetDataSource(dt_p)
         rep.SetParameterValue("sal", Trim(t6.Text))
