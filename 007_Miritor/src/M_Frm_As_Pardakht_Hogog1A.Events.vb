@@ -248,3 +248,87 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         Form_gozaresh.ShowDialog()
     End Sub
 End Class
+
+Partial Public Class M_Frm_As_Pardakht_Hogog1A
+
+    ''' <summary>"دیسکت بانک سپه": one line "account$amount$+$9" for each person, as M_Frm_As_Pardakht_Hogog1 writes it.</summary>
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
+        BankDisk("سپه", "banksepah.TXT",
+                 Sub(w, staff, bankAccount, total)
+                     For Each r As DataRow In staff.Rows
+                         w.WriteLine(r("shomare_hesab").ToString.Trim & "$" & r("mablag_k").ToString.Trim & "$" & "+$9")
+                     Next
+                 End Sub)
+    End Sub
+
+    ''' <summary>"دیسکت بانک شهر": a header "1,count,sum", the paying account "account,sum,D", then "account,amount,C" for each person, as in M_Frm_As_Pardakht_Hogog1.</summary>
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
+        BankDisk("شهر", "ListBankShahr.TXT",
+                 Sub(w, staff, bankAccount, total)
+                     w.WriteLine("1," & staff.Rows.Count & "," & total)
+                     w.WriteLine(bankAccount & "," & total & ",D")
+                     For Each r As DataRow In staff.Rows
+                         w.WriteLine(r("shomare_hesab").ToString.Trim & "," & r("mablag_k").ToString.Trim & ",C")
+                     Next
+                 End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The bank file of this payment for the bank whose name holds bankName among the banks of the
+    ''' payment place: every person needs an account at that bank (the one in force at the start of
+    ''' the paid month); the file goes to a folder named year+month under the folder chosen.
+    ''' </summary>
+    Private Sub BankDisk(ByVal bankName As String, ByVal fileName As String, ByVal write As Action(Of IO.StreamWriter, DataTable, String, Long))
+        Const Scope As String = " and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+        Dim bankCmd As SqlCommand = ScopedCommand("select code_sazeman, Shomarehesab from p_sazeman_show where name_sazeman like @bank and noe=N'بانک' and geyre_faal='0' and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2" & Scope)
+        bankCmd.Parameters.AddWithValue("@bank", "%" & bankName & "%")
+        bankCmd.Parameters.AddWithValue("@g", code_g)
+        bankCmd.Parameters.AddWithValue("@k", code_k)
+        bankCmd.Parameters.AddWithValue("@m", code_m)
+        bankCmd.Parameters.AddWithValue("@t", code_t)
+        bankCmd.Parameters.AddWithValue("@t2", code_t2)
+        Dim bank As DataTable = ScopedTable(bankCmd)
+        If bank.Rows.Count < 1 Then
+            Pmsgbox.ShowMessage(1, "بانک " & bankName & " تعریف نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim staffCmd As SqlCommand = ScopedCommand("select a.code_p, a.azafekari + a.mamoriat + a.jime + a.eidi + a.mabalg_joze + a.PayanKar + a.refahi as mablag_k, '' as shomare_hesab from p_As_Pardakht_Hogog as a inner join p_As_Pardakht_Hogog_sarbarg as b on a.code_dy=b.code_dy and a.code_da=b.code_da and a.salmali=b.salmali and a.code=b.code " &
+                                                   "where a.code=@code and b.sal=@sal and b.mah=@mah and b.salmali=@salmali and b.code_a=@code_a and b.code_sh=@code_sh and b.code_b=@code_b and b.code_da=@code_da and b.code_dy=@code_dy")
+        staffCmd.Parameters.AddWithValue("@code", Val(t1.Text))
+        staffCmd.Parameters.AddWithValue("@sal", Val(t6.Text))
+        staffCmd.Parameters.AddWithValue("@mah", c1.SelectedIndex + 1)
+        Dim staff As DataTable = ScopedTable(staffCmd)
+        If staff.Rows.Count < 1 Then Exit Sub
+        Dim start As String = Trim(t6.Text) & "/" & set_mah(c1.SelectedIndex + 1) & "/01"
+        Dim total As Long = 0
+        For Each r As DataRow In staff.Rows
+            Dim acc As SqlCommand = ScopedCommand("select top 1 shomare_hesab from p_ep_Bank where code_sazeman=@org and NoeHesab=N'حساب شخص' and code_p=@code_p and tarikh_ejra<=@start" & Scope & " order by tarikh_ejra desc")
+            acc.Parameters.AddWithValue("@org", Trim(bank.Rows(0)(0).ToString))
+            acc.Parameters.AddWithValue("@code_p", Trim(r("code_p").ToString))
+            acc.Parameters.AddWithValue("@start", start)
+            Dim account As String = Trim(acc.ExecuteScalar() & "")
+            If account = "" Then
+                Pmsgbox.ShowMessage(1, "شماره حساب برخی پرسنل ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
+            r("shomare_hesab") = account
+            r("mablag_k") = CLng(Val(r("mablag_k").ToString))
+            total += CLng(Val(r("mablag_k").ToString))
+        Next
+        Using dlg As New FolderBrowserDialog
+            If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+            Dim folder As String = IO.Path.Combine(dlg.SelectedPath, Trim(t6.Text) & set_mah(c1.SelectedIndex + 1).ToString)
+            IO.Directory.CreateDirectory(folder)
+            For Each old As String In IO.Directory.GetFiles(folder)
+                Try
+                    IO.File.Delete(old)
+                Catch ex As Exception
+                End Try
+            Next
+            Using w As New IO.StreamWriter(IO.Path.Combine(folder, fileName), False, System.Text.Encoding.Unicode)
+                write(w, staff, Trim(bank.Rows(0)(1).ToString), total)
+            End Using
+        End Using
+        Pmsgbox.ShowMessage(1, "تهیه دیسکت بانک انجام شد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+    End Sub
+End Class
