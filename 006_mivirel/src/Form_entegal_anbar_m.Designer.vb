@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_entegal_anbar_m
     Inherits System.Windows.Forms.Form
 

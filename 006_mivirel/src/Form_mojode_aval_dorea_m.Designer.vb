@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_mojode_aval_dorea_m
     Inherits System.Windows.Forms.Form
 

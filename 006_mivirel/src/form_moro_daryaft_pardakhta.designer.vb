@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_moro_daryaft_pardakhta
     Inherits System.Windows.Forms.Form
 
