@@ -191,7 +191,7 @@ Partial Public Class Form_anbargardani
     End Sub
 
 
-    Private Sub Form_anbargardani_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_anbargardani_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is allowed when the document is registered, has no code, or has no rows. An
         ' unregistered document that still has rows cancels the close.
         If Val(TextBox10.Text) <> 0 Or Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
