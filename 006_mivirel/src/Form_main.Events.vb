@@ -1,0 +1,80 @@
+Imports System.IO
+' Handlers of Form_main's base-data menu (اطلاعات پایه), its user menu and its clock, which the
+' designer declares but nothing joined.
+Partial Public Class Form_main
+
+    ''' <summary>True when a fiscal year is shown (ToolStripTextBox5 from char 11), as every document
+    ''' menu checks; otherwise tells the user to pick one.</summary>
+    Private Function salmali_entekhab() As Boolean
+        If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام " _
+                  , System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        Return True
+    End Function
+
+    Private Sub anbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles anbar.Click
+        If salmali_entekhab() Then Form_tarif_anbar_a1.ShowDialog()
+    End Sub
+
+    Private Sub vahad_kala_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vahad_kala.Click
+        If salmali_entekhab() Then Form_vahad_kala_a.ShowDialog()
+    End Sub
+
+    Private Sub tarif_kala_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tarif_kala.Click
+        If salmali_entekhab() Then Form_tarif_kala_a.ShowDialog()
+    End Sub
+
+    Private Sub tarif_sarfasl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tarif_sarfasl.Click
+        If salmali_entekhab() Then Form_tarif_hasab_a.ShowDialog()
+    End Sub
+
+    Private Sub tarif_karbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tarif_karbar.Click
+        Form_tarif_karbar_a.ShowDialog()
+    End Sub
+
+    Private Sub exit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exit1.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>Picks a picture for the main window and stores it as the user's vorod.arm, which
+    ''' Form2_Shown loads; the delete item above writes an empty one the same way.</summary>
+    Private Sub entakhab_backgrand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles entakhab_backgrand.Click
+        dlgFileOpenBackground.FileName = ""
+        dlgFileOpenBackground.Filter = "Image files (*.jpg;*.jpeg;*.bmp;*.png;*.gif)|*.jpg;*.jpeg;*.bmp;*.png;*.gif|All files (*.*)|*.*"
+        If dlgFileOpenBackground.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Dim bt As Byte() = File.ReadAllBytes(dlgFileOpenBackground.FileName)
+        Try
+            PictureBox1.Image = Image.FromStream(New MemoryStream(bt))
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, "فایل انتخاب شده عکس نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
+        Dim com As New SqlClient.SqlCommand
+        com.Connection = Form_voroda.con
+        com.CommandText = " update vorod set arm=@arm where code=@code and ramze=@ramze"
+        com.Parameters.AddWithValue("@code", Trim(Form_voroda.TextBox3.Text))
+        com.Parameters.AddWithValue("@ramze", Fensaro.Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
+        com.Parameters.AddWithValue("@arm", bt)
+        Dim opened As Boolean = False
+        If com.Connection.State <> ConnectionState.Open Then com.Connection.Open() : opened = True
+        Try
+            com.ExecuteNonQuery()
+        Finally
+            If opened Then com.Connection.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The clock: keeps info (and the minute and second strings m and s, which the backup
+    ''' file name uses) at the local time and shows it in ToolStripTextBox2.</summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim now As DateTime = DateTime.Now
+        info.wYear = now.Year : info.wMonth = now.Month : info.wDay = now.Day
+        info.wDayOfWeek = now.DayOfWeek
+        info.wHour = now.Hour : info.wMinute = now.Minute : info.wSecond = now.Second
+        m = Format(info.wMinute, "00")
+        s = Format(info.wSecond, "00")
+        ToolStripTextBox2.Text = Format(info.wHour, "00") & ":" & m & ":" & s
+    End Sub
+End Class
