@@ -99,7 +99,7 @@ Partial Public Class Form_dafaterhesbdari_a
 
     End Sub
 
-    Private Sub TextBox49_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox49_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox49.KeyDown
         ' Down and Enter leave the field only once a name was found, so an unknown code keeps
         ' focus here.
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
@@ -121,7 +121,7 @@ Partial Public Class Form_dafaterhesbdari_a
     ''' RadioButton11 picks which branch of the field chain comes next: TextBox51 then TextBox55, or
     ''' TextBox53 then TextBox54; both join at TextBox50.
     ''' </summary>
-    Private Sub ComboBox32_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox32_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox32.KeyDown
         If e.KeyCode = Keys.Enter Then
             If RadioButton11.Checked = True Then
                 TextBox51.Focus()
@@ -131,7 +131,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub ComboBox32_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox32_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox32.KeyPress
         ' Every character except Enter is replaced with a null char, which keeps typed text out of
         ' the combo; Enter still reaches the KeyDown handler.
         If e.KeyChar <> Chr(13) Then
@@ -139,56 +139,56 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub ComboBox31_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox31_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox31.KeyDown
         If e.KeyCode = Keys.Enter Then
             TextBox52.Focus()
         End If
     End Sub
 
-    Private Sub ComboBox31_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox31_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox31.KeyPress
         If e.KeyChar <> Chr(13) Then
             e.KeyChar = ""
         End If
     End Sub
 
-    Private Sub ComboBox30_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox30_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox30.KeyDown
         If e.KeyCode = Keys.Enter Then
             ComboBox29.Focus()
         End If
     End Sub
 
-    Private Sub ComboBox30_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox30_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox30.KeyPress
         If e.KeyChar <> Chr(13) Then
             e.KeyChar = ""
         End If
     End Sub
 
 
-    Private Sub ComboBox29_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox29_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox29.KeyDown
         If e.KeyCode = Keys.Enter Then
             CheckBox7.Focus()
         End If
     End Sub
 
-    Private Sub ComboBox29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox29.KeyPress
         If e.KeyChar <> Chr(13) Then
             e.KeyChar = ""
         End If
     End Sub
 
-    Private Sub ComboBox28_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox28_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox28.KeyDown
         If e.KeyCode = Keys.Enter Then
             TextBox46.Focus()
         End If
     End Sub
 
-    Private Sub ComboBox28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox28.KeyPress
         If e.KeyChar <> Chr(13) Then
             e.KeyChar = ""
         End If
     End Sub
 
-    Private Sub TextBox51_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox51_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox51.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox32.Focus()
         End If
@@ -197,7 +197,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox55_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox55_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox55.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox51.Focus()
         End If
@@ -206,7 +206,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox53_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox53_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox53.KeyDown
         If e.KeyCode = Keys.Up Then
             ' Up goes to TextBox55 from the other branch, whichever radio button is checked.
             TextBox55.Focus()
@@ -216,7 +216,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox54_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox54_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox54.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox53.Focus()
         End If
@@ -225,7 +225,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox50_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox50_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox50.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox54.Focus()
         End If
@@ -234,7 +234,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox48_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox48_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox48.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox50.Focus()
         End If
@@ -243,7 +243,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub CheckBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox7.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' A ToolStripButton is not a control, so the navigator strip must become the active
             ' control before the button can take the selection.
@@ -262,7 +262,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox28_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox28_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox28.TextChanged
         Dim tbl As New DataTable
         ' Runs on every text change. Quotes are doubled to keep the values inside the SQL
         ' literals. Rows with id '1' match in any fiscal year; when several rows match, the first
@@ -276,14 +276,14 @@ Partial Public Class Form_dafaterhesbdari_a
 
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
 
     End Sub
 
     ''' <summary>
     ''' Looks up the subsidiary name for the code typed in TextBox49 within the current fiscal year.
     ''' </summary>
-    Private Sub TextBox49_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox49_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox49.TextChanged
         Dim dttf As DataTable
         Dim k, I, V As Integer
         ' The whole year's table is read on every keystroke and matched in memory.

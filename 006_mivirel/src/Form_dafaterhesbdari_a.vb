@@ -129,7 +129,7 @@ Partial Public Class Form_dafaterhesbdari_a
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub sanadaz_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub sanadaz_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles sanadaz.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             ' Down or Enter on an empty field shows a message and keeps focus; the cursor moves to
             ' sanadta only when there is text.
@@ -141,7 +141,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
 
     End Sub
-    Private Sub sanadta_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub sanadta_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles sanadta.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             If sanadta.Text = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات را وارد كنيد ", " پيغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -180,7 +180,7 @@ Partial Public Class Form_dafaterhesbdari_a
             Return 0
         End Try
     End Function
-    Private Sub TextBox2_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox2_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.ActiveControl = sanadaz
         ElseIf e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -194,7 +194,7 @@ Partial Public Class Form_dafaterhesbdari_a
     End Sub
 
 
-    Private Sub TextBox2_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox2.TextChanged
 
 
         ' Removes the slashes and reformats the digits. Example: "14020715" becomes "1402/07/15".
@@ -212,7 +212,7 @@ Partial Public Class Form_dafaterhesbdari_a
     ''' Date mode disables and clears the voucher-number range, then fills the date range with the
     ''' fiscal year's first and last dates.
     ''' </summary>
-    Private Sub tarikhaz_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub tarikhaz_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles tarikhaz.CheckedChanged
         Try
             If tarikhaz.Checked = True Then
                 TextBox2.Enabled = True
@@ -239,7 +239,7 @@ Partial Public Class Form_dafaterhesbdari_a
     ''' Voucher-number mode does the reverse: it fills the fiscal year's first and last voucher
     ''' numbers and disables and clears the date range.
     ''' </summary>
-    Private Sub sndaz_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub sndaz_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles sndaz.CheckedChanged
         Try
             If sndaz.Checked = True Then
                 sanadaz.Focus()
@@ -260,7 +260,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End Try
     End Sub
 
-    Private Sub ComboBox1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox1.KeyPress
 
 
         If ComboBox1.Text <> "" Then
@@ -271,7 +271,7 @@ Partial Public Class Form_dafaterhesbdari_a
         e.KeyChar = Nothing
     End Sub
 
-    Private Sub tarikhta_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tarikhta_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tarikhta.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox2.Focus()
         End If
@@ -287,7 +287,7 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub tarikhta_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub tarikhta_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles tarikhta.KeyPress
         ' Enter leaves the end date only when it has text.
         If tarikhta.Text <> "" Then
             If e.KeyChar = Chr(13) Then ComboBox1.Focus()
@@ -325,24 +325,24 @@ Partial Public Class Form_dafaterhesbdari_a
 
 
     End Sub
-    Private Sub ComboBox3_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox3_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox3.KeyPress
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
-    Private Sub ComboBox4_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox4_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles ComboBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = CheckBox1
             Exit Sub
         End If
     End Sub
 
-    Private Sub ComboBox4_KeyPress(sender As [Object], e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox4_KeyPress(sender As [Object], e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox4.KeyPress
         ' All typing is blocked; ComboBox4 is pick-only.
         e.KeyChar = Nothing
     End Sub
 
 
-    Private Sub ComboBox3_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox3_TextChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox3.TextChanged
 
         If ComboBox3.Text = "ماهيانه" Then
             ' Cleared first so setting "1" is always a real change to ComboBox4's text.
@@ -371,7 +371,7 @@ Partial Public Class Form_dafaterhesbdari_a
 
     End Sub
     
-    Private Sub ComboBox3_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox3_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
 
         If Trim(ComboBox3.Text) <> "ماهيانه" Then
             If e.KeyCode = Keys.Enter Then
@@ -385,7 +385,7 @@ Partial Public Class Form_dafaterhesbdari_a
             End If
         End If
     End Sub
-    Private Sub CheckBox1_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox1_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles CheckBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' A ToolStrip button is not a control, so the navigator is made active first and then
             ' the button is selected.
@@ -394,14 +394,14 @@ Partial Public Class Form_dafaterhesbdari_a
         End If
     End Sub
 
-    Private Sub TextBox6_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox6_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles TextBox6.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             Me.ActiveControl = BindingNavigator1
             ToolStripButton3.Select()
         End If
     End Sub
 
-    Private Sub tarikhta_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub tarikhta_TextChanged(sender As System.Object, e As System.EventArgs) Handles tarikhta.TextChanged
         tarikhta.Text = Format(Val(Replace(tarikhta.Text, "/", "")), "####/##/##")
         tarikhta.SelectionStart = Len(tarikhta.Text)
 
@@ -409,7 +409,7 @@ Partial Public Class Form_dafaterhesbdari_a
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
         Close()
     End Sub
-    Private Sub TextBox28_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox28_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox28.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
 
             ' TextBox29 must be non-empty before leaving the account field; otherwise an error is
@@ -427,7 +427,7 @@ Partial Public Class Form_dafaterhesbdari_a
             My.Forms.Form_list_hasab_kola.ShowDialog()
         End If
     End Sub
-    Private Sub ComboBox12_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox12_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox12.KeyDown
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             ' The next field depends on the range type: RadioButton3 leads to the voucher-number
             ' range (TextBox11), otherwise to the date range (TextBox13).
@@ -442,14 +442,14 @@ Partial Public Class Form_dafaterhesbdari_a
             TextBox28.Focus()
         End If
     End Sub
-    Private Sub TextBox11_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox11_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox11.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox12.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox15.Focus()
         End If
     End Sub
-    Private Sub TextBox15_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox15_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox15.KeyDown
 
         If e.KeyCode = Keys.Up Then
             TextBox11.Focus()
@@ -458,42 +458,42 @@ Partial Public Class Form_dafaterhesbdari_a
             TextBox30.Focus()
         End If
     End Sub
-    Private Sub TextBox13_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox13_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox13.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox15.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox14.Focus()
         End If
     End Sub
-    Private Sub TextBox14_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox14_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox14.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox13.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox30.Focus()
         End If
     End Sub
-    Private Sub TextBox30_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox30_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox30.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox14.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox31.Focus()
         End If
     End Sub
-    Private Sub TextBox31_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox31_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox31.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox30.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             ComboBox21.Focus()
         End If
     End Sub
-    Private Sub ComboBox21_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox21_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox21.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox31.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox12.Focus()
         End If
     End Sub
-    Private Sub TextBox52_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox52_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox52.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox31.Focus()
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
@@ -504,39 +504,39 @@ Partial Public Class Form_dafaterhesbdari_a
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
-    Private Sub ComboBox21_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox21_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox21.KeyPress
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
-    Private Sub ComboBox10_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox10_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox10.KeyDown
         If e.KeyCode = Keys.Enter Then ComboBox9.Focus()
     End Sub
-    Private Sub ComboBox10_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox10_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox10.KeyPress
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
-    Private Sub ComboBox9_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox9_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox9.KeyDown
         If e.KeyCode = Keys.Enter Then CheckBox3.Focus()
     End Sub
-    Private Sub ComboBox9_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox9_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox9.KeyPress
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
 
-    Private Sub ComboBox11_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox11_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles ComboBox11.KeyDown
         If e.KeyCode = Keys.Enter Then TextBox10.Focus()
     End Sub
-    Private Sub ComboBox11_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ComboBox11_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox11.KeyPress
         If e.KeyChar <> Chr(13) Then e.KeyChar = Nothing
 
     End Sub
-    Private Sub CheckBox3_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox3_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles CheckBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = BindingNavigator1
             ToolStripButton3.Select()
         End If
     End Sub
-    Private Sub TextBox10_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox10_KeyDown(sender As [Object], e As System.Windows.Forms.KeyEventArgs) Handles TextBox10.KeyDown
         If e.KeyCode = Keys.Up Then
             ComboBox11.Focus()
         ElseIf e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -547,7 +547,7 @@ Partial Public Class Form_dafaterhesbdari_a
 
     End Sub
 
-    Private Sub TextBox12_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox12_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox12.KeyDown
 
         If e.KeyCode = Keys.Up Then
             ComboBox21.Focus()
