@@ -14,16 +14,16 @@ Partial Public Class Form_taraza
     Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
     Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         form_show()
     End Sub
     ''' <summary>
     ''' Every tab switch reloads through form_show, the same path as the refresh button.
     ''' </summary>
-    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs)
+    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
         form_show()
     End Sub
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Me.Close()
     End Sub
 
@@ -44,7 +44,7 @@ Partial Public Class Form_taraza
         End If
     End Sub
 
-    Private Sub ComboBox32_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox32_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox32.KeyUp
 
         If e.KeyCode = Keys.F9 Then
             show_kol()
@@ -60,7 +60,7 @@ Partial Public Class Form_taraza
             ComboBox32.Text = Trim((ComboBox32.Items.Item(0)))
         End If
     End Sub
-    Private Sub ComboBox29_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox29_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox29.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -73,7 +73,7 @@ Partial Public Class Form_taraza
         End If
     End Sub
 
-    Private Sub ComboBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -85,7 +85,7 @@ Partial Public Class Form_taraza
             ComboBox1.Text = Trim((ComboBox1.Items.Item(0)))
         End If
     End Sub
-    Private Sub ComboBox30_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox30_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox30.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -97,7 +97,7 @@ Partial Public Class Form_taraza
         End If
     End Sub
 
-    Private Sub ComboBox2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox2.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -143,7 +143,7 @@ Partial Public Class Form_taraza
             ComboBox22.Text = Trim((ComboBox22.Items.Item(0)))
         End If
     End Sub
-    Private Sub ComboBox24_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox24_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox24.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -155,7 +155,7 @@ Partial Public Class Form_taraza
         End If
     End Sub
 
-    Private Sub ComboBox26_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox26_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox26.KeyUp
         If e.KeyCode = Keys.F9 Then
             show_kol()
         End If
@@ -166,7 +166,7 @@ Partial Public Class Form_taraza
             ComboBox26.Text = Trim((ComboBox26.Items.Item(0)))
         End If
     End Sub
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' Only a lone zero, surrounding spaces allowed, is cleared; "00" or "0.5" stay. Clear
         ' raises TextChanged again with empty text, which fails this test, so it stops there.
         If Trim(TextBox1.Text) = "0" Then
@@ -180,7 +180,7 @@ Partial Public Class Form_taraza
         End If
     End Sub
 
-    Private Sub TabItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabItem1.Click
         ' Matches by the tab's Name string, so renaming TabItem1 or TabItem2 stops the focus move
         ' without any error.
         If TabControl1.SelectedTab.Name = "TabItem1" Then
