@@ -777,7 +777,7 @@ CREATE TABLE [dbo].[groh_kala] (
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [salmali] int NULL,
-    [amval] int NULL
+    [amval] bit NULL
 )
 GO
 
