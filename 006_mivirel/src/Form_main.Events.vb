@@ -30,6 +30,24 @@ Partial Public Class Form_main
         If salmali_entekhab() Then Form_tarif_hasab_a.ShowDialog()
     End Sub
 
+    ''' <summary>مدیریت سال مالی: the fiscal-year list (Form_entakhab_salmali_a) sets the year shown
+    ''' (ToolStripTextBox5, TextBox5); the module's year (codesalmali, namesalmali, sal) follows it, as
+    ''' Form2_Shown sets them for the latest year.</summary>
+    Private Sub sal_mali_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sal_mali.Click
+        Form_entakhab_salmali_a.ShowDialog()
+        If Trim(TextBox5.Text) = "" Or Trim(TextBox5.Text) = Trim(codesalmali & "") Then Exit Sub
+        Dim adpt As New SqlClient.SqlDataAdapter("SELECT code, name, substring(shoro,1,4) FROM sal_mali WHERE code=@code", Form_voroda.con)
+        adpt.SelectCommand.Parameters.AddWithValue("@code", Val(TextBox5.Text))
+        Dim dt As New DataTable
+        adpt.Fill(dt)
+        If dt.Rows.Count > 0 Then
+            ToolStripStatusLabel5.Text = "سال مالی :" & Trim(dt.Rows(0).Item(1).ToString)
+            codesalmali = Trim(dt.Rows(0).Item(0).ToString)
+            namesalmali = "سال مالی :" & Trim(dt.Rows(0).Item(1).ToString)
+            sal = Trim(dt.Rows(0).Item(2).ToString)
+        End If
+    End Sub
+
     Private Sub tarif_karbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tarif_karbar.Click
         Form_tarif_karbar_a.ShowDialog()
     End Sub
