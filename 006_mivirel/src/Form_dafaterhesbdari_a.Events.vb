@@ -33,8 +33,7 @@ Partial Public Class Form_dafaterhesbdari_a
         Me.Close()
     End Sub
 
-    Private Sub Form_dafaterhesbdari_a_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyUp, ComboBox33.KeyUp, ComboBox34.KeyUp, _
-        RadioButton11.KeyUp, RadioButton12.KeyUp, RadioButton3.KeyUp, RadioButton4.KeyUp, TabControl1.KeyUp, TextBox46.KeyUp, TextBox5.KeyUp
+    Private Sub Form_dafaterhesbdari_a_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyUp, ComboBox33.KeyUp, ComboBox34.KeyUp, RadioButton11.KeyUp, RadioButton12.KeyUp, RadioButton3.KeyUp, RadioButton4.KeyUp, TabControl1.KeyUp, TextBox46.KeyUp, TextBox5.KeyUp
         If e.KeyCode = Keys.F9 Then namayesh()
         If e.KeyCode = Keys.F6 Then chap()
         If e.KeyCode = Keys.Escape Then Me.Close()
