@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class A_Frm_sal_mali
     Inherits System.Windows.Forms.Form
 

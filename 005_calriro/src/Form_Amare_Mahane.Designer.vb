@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Amare_Mahane
     Inherits System.Windows.Forms.Form
 
