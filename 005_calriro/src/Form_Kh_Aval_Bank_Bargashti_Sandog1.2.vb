@@ -4,7 +4,7 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
     Public table_name As String
     Public j As Integer
     Public i As Integer
-    Private Sub Form_Kh_Aval_Sandog_Shown(sender As Object, e As EventArgs)
+    Private Sub Form_Kh_Aval_Sandog_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             Dim style As New DataGridViewCellStyle()
             style.BackColor = Color.WhiteSmoke

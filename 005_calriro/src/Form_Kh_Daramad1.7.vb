@@ -232,7 +232,7 @@ Partial Public Class Form_Kh_Daramad1
     End Sub
 
 
-    Private Sub ListBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox3.Enter
         ' Focus entering the list is redirected to the navigator.
         Me.ActiveControl = BindingNavigator1
     End Sub

@@ -4,7 +4,7 @@ Imports Fensaro
 Partial Public Class Form_Kh_Daryaft2
     Inherits System.Windows.Forms.Form
 
-    Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
         Dim shtagirt As New DataTable
         If Trim(t1.Text) = Trim(TextBox22.Text) Then
         Else
@@ -184,7 +184,7 @@ Partial Public Class Form_Kh_Daryaft2
         Me.ActiveControl = t1
     End Sub
 
-    Private Sub Form_Kh_Daryaft_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Kh_Daryaft_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F4 Then
             sabt()
 

@@ -9,7 +9,7 @@ Partial Public Class Form_Kh_Daryaft2
     ''' CurrentCell can be Nothing. Each later Try stops at the first failure, so an empty type cell
     ''' (column 1) skips the rest of that block.
     ''' </summary>
-    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
 
         Try
             DataGridView1.CurrentCell.ReadOnly = False
@@ -258,7 +258,7 @@ Partial Public Class Form_Kh_Daryaft2
         End Try
     End Sub
 
-    Private Sub ch1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ch1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ch1.CheckedChanged
 
     End Sub
 
@@ -266,7 +266,7 @@ Partial Public Class Form_Kh_Daryaft2
     ''' insert() runs before sabt1, and only while t17 holds a positive amount once the commas are
     ''' removed. Each key release writes to the database.
     ''' </summary>
-    Private Sub t13_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t13_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t13.KeyUp
         If Val(Replace(t17.Text, ",", "")) > 0 Then
             insert()
         End If
@@ -274,14 +274,14 @@ Partial Public Class Form_Kh_Daryaft2
 
     End Sub
 
-    Private Sub t14_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t14_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t14.KeyUp
         sabt1()
     End Sub
-    Private Sub t15_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t15_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t15.KeyUp
         sabt1()
     End Sub
 
-    Private Sub t3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t3.KeyUp
         sabt1()
     End Sub
 

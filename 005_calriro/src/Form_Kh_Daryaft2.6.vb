@@ -227,12 +227,12 @@ Partial Public Class Form_Kh_Daryaft2
             rpt.PrintToPrinter(1, True, 1, 1000)
         End If
     End Sub
-    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         noe_print = "n" ' chape adi
         print()
     End Sub
 #End Region
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         ' Does nothing while Form_Show_Dafater is visible.
         If Form_Show_Dafater.Visible = True Then
             Exit Sub
@@ -257,7 +257,7 @@ Partial Public Class Form_Kh_Daryaft2
         End If
 
     End Sub
-    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
         If Form_Show_Dafater.Visible = True Then Exit Sub
 
         noe = 2
@@ -274,7 +274,7 @@ Partial Public Class Form_Kh_Daryaft2
             End If
         End If
     End Sub
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         If Form_Show_Dafater.Visible = True Then
             Exit Sub
         End If
@@ -287,7 +287,7 @@ Partial Public Class Form_Kh_Daryaft2
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click
         If Form_Show_Dafater.Visible = True Then
             Exit Sub
         End If

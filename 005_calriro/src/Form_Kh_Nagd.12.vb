@@ -6,7 +6,7 @@ Imports System.Drawing.Printing
 Partial Public Class Form_Kh_Nagd
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
 
 
         ' The network check runs before any input check, so a blocked code exits before anything
@@ -201,7 +201,7 @@ Partial Public Class Form_Kh_Nagd
 
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         Dim repo As New vosol_chek_melatA4
         chap_samat = False
         seting(repo)

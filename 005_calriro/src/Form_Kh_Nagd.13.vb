@@ -180,17 +180,17 @@ Partial Public Class Form_Kh_Nagd
 
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
         ' Prints the transfer lists for the entry whose code is in t1.
         print_list()
     End Sub
 
-    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابToolStripMenuItem.Click
         Form_tarif_hasab.ShowDialog()
         Form_tarif_hasab.Dispose()
     End Sub
 
-    Private Sub تعریفحسابوابستهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفحسابوابستهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابوابستهToolStripMenuItem.Click
         Form_tarif_hasab_Vabaste.ShowDialog()
         Form_tarif_hasab_Vabaste.Dispose()
     End Sub
@@ -205,7 +205,7 @@ Partial Public Class Form_Kh_Nagd
 
     End Sub
 
-    Private Sub چاپToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub چاپToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپToolStripMenuItem.Click
         ' Val returns 0 for empty or non-numeric text, and Nothing compares as 0 here. So an empty
         ' t3 or a t3 of 0 counts as an entry that has not been saved.
         If Val(t3.Text) = Nothing Then

@@ -191,23 +191,23 @@ Partial Public Class Form_Kh_Nagd
         set_sabt()
     End Sub
 
-    Private Sub CheckBox2_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.MouseUp
 
         entakhabkoli()
 
     End Sub
 
-    Private Sub CheckBox2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox2.KeyUp
         If e.KeyCode = Keys.Escape Then
             entakhabkoli()
         End If
     End Sub
 
-    Private Sub TMah_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TMah_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TMah.KeyPress
     End Sub
 
 
-    Private Sub TSal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TSal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TSal.KeyPress
         If Not (IsNumeric(e.KeyChar) Or e.KeyChar = vbBack) Then
             e.KeyChar = Chr(0)
         End If

@@ -3,11 +3,11 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class Form_Kh_Nagd
     Inherits System.Windows.Forms.Form
 
-    Private Sub مستقیمToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub مستقیمToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مستقیمToolStripMenuItem.Click
         print(0, 0, 0, 0, 0, 0)
     End Sub
 
-    Private Sub A4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub A4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles A4ToolStripMenuItem.Click
         Dim dt_sodor_now As New DataTable
         ' A matching samat row with sabtdaramad='1' for the current five codes picks
         ' vosol_chek_melatA4BdoneBank; no match picks vosol_chek_melatA4.
@@ -39,7 +39,7 @@ Partial Public Class Form_Kh_Nagd
         Form_Tanzimat1.ShowDialog()
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
 
     End Sub
 

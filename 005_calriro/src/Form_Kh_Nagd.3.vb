@@ -148,7 +148,7 @@ Partial Public Class Form_Kh_Nagd
         End If
 1:
     End Sub
-    Private Sub tsal_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tsal_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tsal.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Up Then
             t2.Focus()
             GoTo 1
@@ -159,7 +159,7 @@ Partial Public Class Form_Kh_Nagd
         End If
 1:
     End Sub
-    Private Sub tmah_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tmah_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tmah.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Up Then
             t1.Focus()
             GoTo 1

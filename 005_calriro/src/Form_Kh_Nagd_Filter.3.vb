@@ -11,7 +11,7 @@ Partial Public Class Form_Kh_Nagd_Filter
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Call nomayesh()
     End Sub
-    Private Sub t23_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t23_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t23.TextChanged
         ' Slashes are stripped and the digits re-masked, so 12345678 becomes "1234/56/78" however
         ' the user typed it.
         CType(t23, TextBox).Text = Format(Val(Replace(CType(t23, TextBox).Text, "/", "")), "####/##/##")
@@ -20,7 +20,7 @@ Partial Public Class Form_Kh_Nagd_Filter
         ' The end date follows the start date.
         CType(t24, TextBox).Text = CType(t23, TextBox).Text
     End Sub
-    Private Sub t24_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t24_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t24.TextChanged
         CType(t24, TextBox).Text = Format(Val(Replace(CType(t24, TextBox).Text, "/", "")), "####/##/##")
         CType(t24, TextBoxBase).SelectionStart = Len(CType(t24, TextBox).Text)
     End Sub

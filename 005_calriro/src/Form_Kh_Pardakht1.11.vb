@@ -168,7 +168,7 @@ Partial Public Class Form_Kh_Pardakht1
         t1.SelectionStart = Len(t1.Text)
     End Sub
 
-    Private Sub ListBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox3.Enter
         Me.ActiveControl = BindingNavigator1
     End Sub
 
@@ -386,7 +386,7 @@ Partial Public Class Form_Kh_Pardakht1
 
     End Sub
 
-    Private Sub تنضیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تنضیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تنضیماتToolStripMenuItem.Click
         Form_Tanzimat1.ShowDialog()
         ' Settings are reloaded after the dialog closes. sh ends up True only when both
         ' kotrol_sh_chek and h_ch are set. h_ch is read only if the first flag is set.
