@@ -171,7 +171,7 @@ Partial Public Class A_Frm_sal_mali
             Next i
         End If
     End Sub
-    Private Sub TextBoxx1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxx1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxx1.TextChanged
         Dim dt_tem As New DataTable
 
         add_combo_items()
@@ -290,18 +290,18 @@ Partial Public Class A_Frm_sal_mali
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         dg_select()
     End Sub
-    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         dg_select()
     End Sub
-    Private Sub TextBoxx1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxx1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxx1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             TextBoxX2.Focus()
         End If
     End Sub
-    Private Sub TextBoxx2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxx2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxx2.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBoxX1.Focus()
         End If
@@ -314,21 +314,21 @@ Partial Public Class A_Frm_sal_mali
             End If
         End If
     End Sub
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         sabt()
     End Sub
-    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub editToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editToolStripButton.Click
         edit()
     End Sub
 
-    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteToolStripButton.Click
         delete()
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         reset()
     End Sub
-    Private Sub Form_Estekhtam_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Estekhtam_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while the code box is disabled, which set_sabt_edit does for a year
         ' in edit mode.
         If TextBoxX1.Enabled = False Then
@@ -337,7 +337,7 @@ Partial Public Class A_Frm_sal_mali
         Else
         End If
     End Sub
-    Private Sub Form_Estekhtam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Estekhtam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F10 Then
             e.Handled = True
@@ -367,13 +367,13 @@ Partial Public Class A_Frm_sal_mali
         End If
 
     End Sub
-    Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         reset()
         Dim style As New DataGridViewCellStyle()
         style.BackColor = Color.WhiteSmoke
         Me.DataGridView1.AlternatingRowsDefaultCellStyle = style
     End Sub
-    Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Sorted
         Try
             Me.DataGridView1.CurrentRow.Selected = False
             ' After sorting, the selected row no longer matches the loaded year, so the code box
@@ -397,16 +397,16 @@ Partial Public Class A_Frm_sal_mali
 
         Me.TextBoxX2.Focus()
     End Sub
-    Private Sub ComboBox1_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.DropDown
         add_combo_items()
     End Sub
-    Private Sub ComboBox1_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.DropDownClosed
         ' Closing the list with nothing chosen restores the stored previous-year name.
         If ComboBox1.Text = "" Then
             ComboBox1.Text = name_sale_gabli
         End If
     End Sub
-    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Left Then
             ' Handled stops the combo from acting on the key itself before focus moves to the save
             ' button.

@@ -3,7 +3,7 @@ Option Compare Text
 Partial Public Class A_Frm_sal_mali
     Inherits System.Windows.Forms.Form
 
-    Private Sub TextBoxX3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxX3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX3.KeyDown
         If (e.KeyCode = Keys.Up) Then
             TextBoxX2.Focus()
         End If
@@ -19,7 +19,7 @@ Partial Public Class A_Frm_sal_mali
         End If
     End Sub
 
-    Private Sub TextBoxX4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxX4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX4.KeyDown
         If (e.KeyCode = Keys.Up) Then
             TextBoxX3.Focus()
         End If
@@ -45,7 +45,7 @@ Partial Public Class A_Frm_sal_mali
         End If
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         name_sale_gabli = Trim(ComboBox1.Text)
         ' The name is escaped by doubling single quotes and sent as a Unicode literal, and the
         ' lookup is limited to the current set_data codes. A year with the same name under another
@@ -53,7 +53,7 @@ Partial Public Class A_Frm_sal_mali
         code_sale_gabl = Val(objDbfunctions.FunQry("select code from p_sal_mali where name=N'" & Replace(name_sale_gabli, "'", "''") & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.Integer))
     End Sub
 
-    Private Sub closeToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub closeToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closeToolStripButton.Click
         Me.Close()
     End Sub
 
@@ -86,11 +86,11 @@ Partial Public Class A_Frm_sal_mali
         End If
     End Sub
 
-    Private Sub SelectToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectToolStripButton.Click
         entakhab()
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         entakhab()
     End Sub
 

@@ -164,7 +164,7 @@ Partial Public Class Form_Amare_Mahane
 
     End Sub
 
-    Private Sub Form_Amare_Mahane_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Amare_Mahane_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         reset()
 
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class Form_ChapChek1
     Friend WithEvents MaskedTextBox6 As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         Dim dt As DataTable
         Dim k As String
         Dim g As Integer

@@ -23,7 +23,7 @@ Partial Public Class Form_ChapChek1
     Private Shared Function SqlText(ByVal value As String) As String
         Return Replace(value, "'", "''")
     End Function
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ' For the first ComboBox2 value, the three office names listed below get the spaced-digit
         ' layout and all others get printnew1. Any other value uses the layout built in this
         ' method.

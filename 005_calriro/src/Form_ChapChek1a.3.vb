@@ -159,7 +159,7 @@ Partial Public Class Form_ChapChek1a
 
 
     End Sub
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
 
     End Sub

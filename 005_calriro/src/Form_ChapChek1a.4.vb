@@ -238,7 +238,7 @@ Partial Public Class Form_ChapChek1a
         ToolStripButton4_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub چاپعمودیفرمتجدید3ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub چاپعمودیفرمتجدید3ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles چاپعمودیفرمتجدید3ToolStripMenuItem.Click
         ToolStripButton5_Click(Nothing, Nothing)
     End Sub
 End Class

@@ -5,7 +5,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class Form_ChapChek1a
     Inherits System.Windows.Forms.Form
 
-    Private Sub چاپعمودیفرمتجدید4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub چاپعمودیفرمتجدید4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپعمودیفرمتجدید4ToolStripMenuItem.Click
         Dim TOP As Integer
         Dim r As New chek_malat_aslinewT2
         ' Every field below comes from the first row, so at least one row must match. Single

@@ -41,7 +41,7 @@ Partial Public Class Form_Entekhabe_Hesab
         Return Trim(TextBox2.Text).Replace("'", "''")
     End Function
 
-    Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         ' The If/ElseIf chain on noe_frm takes the first match. Only when no listed form name
         ' matches does the Else part look at which screens are visible.
         If noe_frm = "Form_taraz_j_t2_1" Or noe_frm = "Form_taraz_j_t2_2" Or noe_frm = "Form_search_sanad_t2_1" Or noe_frm = "Form_search_sanad_t2_2" Or noe_frm = "Form_search_sanad_kol_t2_1" Or noe_frm = "Form_search_sanad_kol_t2_2" Then
@@ -281,11 +281,11 @@ Partial Public Class Form_Entekhabe_Hesab
     ''' <summary>
     ''' Entering one search box empties the other, so only one box holds text at a time.
     ''' </summary>
-    Private Sub TextBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Enter
         TextBox1.Clear()
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Enter
         TextBox2.Clear()
     End Sub
 

@@ -59,7 +59,7 @@ Partial Class Form_Entekhabe_Hesab
     End Sub
 
     ''' <summary>Opens on the list the calling form needs, unfiltered.</summary>
-    Private Sub Form_Entekhabe_Hesab_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Entekhabe_Hesab_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         TextBox1.Clear()
         TextBox2.Clear()
         TextBox2_TextChanged(TextBox2, System.EventArgs.Empty)

@@ -150,13 +150,13 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         End Try
     End Sub
 
-    Private Sub Form_Entekhabe_Hesab_koli_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Form_Entekhabe_Hesab_koli_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' These two values are emptied on closing, so a later opening of this form does not start
         ' with them.
         code_m_h = "" : shart_taraz_jam = ""
     End Sub
 
-    Private Sub Form_Entekhabe_Hesab_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Entekhabe_Hesab_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' F2 only acts while NewToolStripButton is visible, and the Shown handler hides it.
         If e.KeyCode = Keys.F2 And NewToolStripButton.Visible = True Then
             Try
@@ -171,7 +171,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         End If
     End Sub
 
-    Private Sub Form_Entekhabe_Hesab_Shown(sender As Object, e As EventArgs)
+    Private Sub Form_Entekhabe_Hesab_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         NewToolStripButton.Visible = False
         TextBox1.Clear()
         TextBox2.Clear()
@@ -198,7 +198,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         entakab()
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         If e.KeyCode = Keys.F12 Then entakab()
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         s1 = ""
         If Trim(TextBox1.Text) <> "" Then
             ' Doubling single quotes keeps the typed text inside the SQL literal. For example,
@@ -240,7 +240,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         db_show()
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.TextChanged
         s2 = ""
         If Trim(TextBox2.Text) <> "" Then
             Dim txt As String = Replace(Trim(TextBox2.Text), "'", "''")
@@ -268,17 +268,17 @@ Partial Public Class Form_Entekhabe_Hesab_koli
         db_show()
     End Sub
 
-    Private Sub TextBox2_Enter(sender As Object, e As EventArgs)
+    Private Sub TextBox2_Enter(sender As Object, e As EventArgs) Handles TextBox2.Enter
         ' Entering one box clears the other, so code and name searches are not combined.
         TextBox1.Clear()
     End Sub
 
-    Private Sub TextBox1_Enter(sender As Object, e As EventArgs)
+    Private Sub TextBox1_Enter(sender As Object, e As EventArgs) Handles TextBox1.Enter
         ' Same rule as TextBox2_Enter, in the other direction.
         TextBox2.Clear()
     End Sub
 
-    Private Sub NewToolStripButton_Click(sender As Object, e As EventArgs)
+    Private Sub NewToolStripButton_Click(sender As Object, e As EventArgs) Handles NewToolStripButton.Click
         Try
             Form_tarif_hasab.ShowDialog()
             Form_tarif_hasab.Dispose()

@@ -96,14 +96,14 @@ Partial Class Form_Entekhabe_Hesab_koli
     End Sub
 
     ''' <summary>Enter on the list picks the current row, as F12 does.</summary>
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             e.Handled = True
             entakab()
         End If
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         If e.RowIndex >= 0 Then entakab()
     End Sub
 

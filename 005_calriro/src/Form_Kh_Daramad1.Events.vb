@@ -225,4 +225,28 @@ Partial Public Class Form_Kh_Daramad1
         MoveOn(e, t13, DataGridView1)
     End Sub
 
+    ''' <summary>
+    ''' Date, amount and code boxes as on the twin payment form Form_Kh_Pardakht1: the date is shown
+    ''' as year/month/day, the cash amount t13 grouped in thousands and added to the cheques (t16)
+    ''' in the total t17; account codes take digits only, amounts digits, point and comma.
+    ''' </summary>
+    Private Sub t2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t2.TextChanged
+        t2.Text = Format(Val(Replace(t2.Text, "/", "")), "####/##/##")
+        t2.SelectionStart = Len(t2.Text)
+    End Sub
+
+    Private Sub t13_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t13.TextChanged
+        t13.Text = Format(Val(Replace(t13.Text, ",", "")), "###,###,###,###,###,###")
+        t13.SelectionStart = Len(t13.Text)
+        t17.Text = Val(Replace(t13.Text, ",", "")) + Val(Replace(t16.Text, ",", ""))
+    End Sub
+
+    Private Sub t5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t5.KeyPress, t7.KeyPress, t9.KeyPress, t11.KeyPress
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = ControlChars.Back Then e.KeyChar = ""
+    End Sub
+
+    Private Sub t13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t13.KeyPress, t22.KeyPress
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "." And Not e.KeyChar = ControlChars.Back And Not e.KeyChar = "," Then e.KeyChar = ""
+    End Sub
+
 End Class

@@ -161,4 +161,17 @@ Partial Public Class Form_Kh_Pardakht1
         MoveOn(e, t13, DataGridView1)
     End Sub
 
+    ''' <summary>
+    ''' A header field typed in is saved at once (sabt1), as on the twin Form_Kh_Daryaft2; the cash
+    ''' amount first makes the payment header when there is an amount to pay (t17).
+    ''' </summary>
+    Private Sub t13_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t13.KeyUp
+        If Val(Replace(t17.Text, ",", "")) > 0 Then insert()
+        sabt1()
+    End Sub
+
+    Private Sub t14_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t14.KeyUp, t15.KeyUp
+        sabt1()
+    End Sub
+
 End Class

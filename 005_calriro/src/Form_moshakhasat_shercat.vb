@@ -133,7 +133,7 @@ Public Class Form_moshakhasat_shercat
         Call del()
     End Sub
 
-    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Enter
         Me.ActiveControl = TextBox2
     End Sub
 End Class
