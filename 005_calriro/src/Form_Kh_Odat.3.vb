@@ -21,7 +21,7 @@ Partial Public Class Form_Kh_Odat
 
         End Try
         ' The delete is refused while test_shabake reports the number is open for namekarbar.
-        If test_shabake() Then
+        If test_shabake() = False Then
             pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
             Exit Sub
@@ -246,7 +246,7 @@ Partial Public Class Form_Kh_Odat
 
         If e.KeyCode = Keys.F3 Then
             ' The filter dialog is blocked by the same open-by-another-user check as delete.
-            If test_shabake() Then
+            If test_shabake() = False Then
                 pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 t1.Focus()
                 Exit Sub
