@@ -74,14 +74,14 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
     End Sub
 
     ''' <summary>
-    ''' Row menu: add a row (ایجاد سطر), delete the current row (حذف سطر) while the openings are
-    ''' not posted (t4).
+    ''' Row menu: add a row (ایجاد سطر), delete the current row (حذف سطر, also the toolbar's delete)
+    ''' while the openings are not posted (t4).
     ''' </summary>
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         insert1()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click, ToolStripButton1.Click
         If Trim(t4.Text) <> "" OrElse DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim id As Integer = CInt(Val(DataGridView1.CurrentRow.Cells(39).Value & ""))
         If Pmsgbox.ShowMessage(1, "آیا می خواهید سطر " & DataGridView1.CurrentRow.Cells(0).Value & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> Windows.Forms.DialogResult.Yes Then Exit Sub

@@ -58,7 +58,7 @@ Partial Public Class Form_Kh_DaryaftList
     ''' The first receipt (daryaft1.code_d) of the current row's income account and person, 0 when
     ''' there is none; the contract prints of both list forms are for that receipt.
     ''' </summary>
-    Public Function ReceiptOf(ByVal grid As Janus.Windows.GridEX.GridEX) As Integer
+    Public Shared Function ReceiptOf(ByVal grid As Janus.Windows.GridEX.GridEX) As Integer
         Dim row = grid.CurrentRow
         Dim cmd As New SqlCommand("select min(code_d) from daryaft1 where code_d>0 and salmali=@salmali and code_g_daramad=@g and code_k_daramad=@k and code_m_daramad=@m and code_t_daramad=@t and code_t2_daramad=@t2 and code_gv_daramad=@gv and code_zv_daramad=@zv", ClsFunction.setcon())
         cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
