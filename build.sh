@@ -25,6 +25,7 @@ PASS2="$(ls stubs/*/*.csproj | grep -v SqlServer)
 009_UpdateFensaroExtract/src/UpdateFensaroExtract.csproj
 003_SelbeTo/src/SelbeTo.vbproj
 005_calriro/src/calriro.vbproj
+006_mivirel/src/mivirel.vbproj
 007_Miritor/src/Miritor.vbproj
 002_Bravara/src/Bravara.csproj"
 

@@ -13,7 +13,7 @@ Partial Public Class Form_Tarif_Deh
     Dim s1 As String
     Dim s2 As String
 
-    Friend WithEvents sh_egtasadi As fensaro.TextboxX_chekadAll
+    Friend WithEvents sh_egtasadi As fensaro.TextboxX_fensaroAll
 
     ''' <summary>
     ''' Shared function keys: F2 reset, F4 sabt, F5 del, F11 jumps to the code search box, F12
