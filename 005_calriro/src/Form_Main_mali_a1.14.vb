@@ -3,11 +3,11 @@ Imports System.Data.OleDb
 Partial Public Class Form_Main_mali_a1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form_Main_mali_a1_QueryAccessibilityHelp(ByVal sender As Object, ByVal e As System.Windows.Forms.QueryAccessibilityHelpEventArgs)
+    Private Sub Form_Main_mali_a1_QueryAccessibilityHelp(ByVal sender As Object, ByVal e As System.Windows.Forms.QueryAccessibilityHelpEventArgs) Handles MyBase.QueryAccessibilityHelp
 
     End Sub
 
-    Private Sub Form_Main_mali_a1_GiveFeedback(ByVal sender As Object, ByVal e As GiveFeedbackEventArgs)
+    Private Sub Form_Main_mali_a1_GiveFeedback(ByVal sender As Object, ByVal e As GiveFeedbackEventArgs) Handles MyBase.GiveFeedback
 
     End Sub
 

@@ -16,7 +16,7 @@ Partial Public Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub tagiir_ramze_karbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tagiir_ramze_karbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tagiir_ramze_karbar.Click
         ' When TestShow returns False the command stops before the fiscal-year message, so a user
         ' without the right never sees the year prompt.
         If set_data.TestShow("زیرسیستم ها", "مغایرت بانکی") = False Then Exit Sub
@@ -165,7 +165,7 @@ Partial Public Class Form_Main_mali_a1
         Form_Taraze_Vabaste_Hesab.Tag = "0"
     End Sub
 
-    Private Sub Form_Main_mali_a1_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Main_mali_a1_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LocationChanged
 
     End Sub
     Private Sub ButtonItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem47.Click
@@ -287,7 +287,7 @@ Partial Public Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub تعریفشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفشرکتToolStripMenuItem.Click
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub

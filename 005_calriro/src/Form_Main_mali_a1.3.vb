@@ -44,7 +44,7 @@ Partial Public Class Form_Main_mali_a1
             Dim postBody As Byte() = Encoding.UTF8.GetBytes(JSONData)
 
             ' We need to create and send the URI as a request
-            Dim requestUriadd As New System.Uri("http://203.0.113.10:8091/api/auth/PostToken")
+            Dim requestUriadd As New System.Uri("http://" & SamaneHost & ":8091/api/auth/PostToken")
 
 
             Dim requestJson As String = SendRequest(requestUriadd, postBody, "application/json", "POST")
@@ -66,7 +66,7 @@ Partial Public Class Form_Main_mali_a1
 
                             'رفع سند پیش نویسی
 
-                            Dim requestUriaddateSanad As New System.Uri("http://203.0.113.10:8091/api/Financial/PostRemoveDoc?orgdocId=" & dtdelete.Rows(i)("Code_SSazman").ToString & "")
+                            Dim requestUriaddateSanad As New System.Uri("http://" & SamaneHost & ":8091/api/Financial/PostRemoveDoc?orgdocId=" & dtdelete.Rows(i)("Code_SSazman").ToString & "")
                             Dim JSONDataAddsanad As String = ""
 
 
@@ -158,7 +158,7 @@ Partial Public Class Form_Main_mali_a1
                             Dim postBodyadd As Byte() = Encoding.UTF8.GetBytes(JSONDataAdd)
 
                             ' We need to create and send the URI as a request
-                            Dim requestUriaddateadd As New System.Uri("http://203.0.113.10:8091/api/Financial/PostAddDoc")
+                            Dim requestUriaddateadd As New System.Uri("http://" & SamaneHost & ":8091/api/Financial/PostAddDoc")
 
                             Dim requestJsonadd As String = SendRequestHed(requestUriaddateadd, postBodyadd, "application/json", "POST", resaltGetToken.Data)
 
@@ -269,7 +269,7 @@ ingoto:
             Dim postBody As Byte() = Encoding.UTF8.GetBytes(JSONData)
 
             ' We need to create and send the URI as a request
-            Dim requestUrigetToken As New System.Uri("http://203.0.113.10:8092/api/Auth/PostToken")
+            Dim requestUrigetToken As New System.Uri("http://" & SamaneHost & ":8092/api/Auth/PostToken")
 
             Dim requestJsonGetToken As String = SendRequest(requestUrigetToken, postBody, "application/json", "POST")
             Dim resaltGetToken As New MyDetail2
@@ -282,7 +282,7 @@ ingoto:
                         Try
 
 
-                            Dim requestUriDelete As New System.Uri("http://203.0.113.10:8092/api/Financial/PostRemoveDoc?orgdocId=" & dtSanadDelete.Rows(i)("Code_SSazman").ToString & "")
+                            Dim requestUriDelete As New System.Uri("http://" & SamaneHost & ":8092/api/Financial/PostRemoveDoc?orgdocId=" & dtSanadDelete.Rows(i)("Code_SSazman").ToString & "")
                             Dim JSONDataDelete As String = ""
 
 

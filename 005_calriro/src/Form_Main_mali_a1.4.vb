@@ -8,7 +8,7 @@ Imports Janus.Windows.UI.Tab
 Partial Public Class Form_Main_mali_a1
     Inherits System.Windows.Forms.Form
 
-    Private Sub مشخصاتشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub مشخصاتشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مشخصاتشرکتToolStripMenuItem.Click
         Try
             ' The previous instance is disposed so each click shows a new form; any exception,
             ' such as when none exists yet, is ignored.
@@ -32,7 +32,7 @@ Partial Public Class Form_Main_mali_a1
 
     End Sub
 
-    Private Sub تعToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعToolStripMenuItem.Click
         Dim DA As Boolean
         ' The permission check runs before the fiscal year check, so a user without access gets no
         ' year prompt.
@@ -59,7 +59,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub تعریفحسابهایشناورToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفحسابهایشناورToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابهایشناورToolStripMenuItem.Click
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -68,7 +68,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub تعریفشرحهایثابتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفشرحهایثابتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفشرحهایثابتToolStripMenuItem.Click
         Dim DA As Boolean
         DA = TestShow("اطلاعات پایه", "تعریف شرح ثابت")
         If DA = False Then Exit Sub
@@ -80,7 +80,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub BubbleButton7_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs)
+    Private Sub BubbleButton7_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles BubbleButton7.Click
         Dim DA As Boolean
         DA = TestShow("ثبت اسناد", "سند حسابداری")
         If DA = False Then Exit Sub
@@ -92,12 +92,12 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub BubbleButton4_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs)
+    Private Sub BubbleButton4_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles BubbleButton4.Click
         ' This opens with no permission or fiscal year check.
         Form_ٍErsal.ShowDialog()
     End Sub
 
-    Private Sub سندحسابداریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub سندحسابداریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندحسابداریToolStripMenuItem.Click
 
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -161,11 +161,11 @@ view_sanad:
         End If
     End Sub
 
-    Private Sub exit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub exit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exit1.Click
         Me.Close()
     End Sub
 
-    Private Sub Form_Main_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form_Main_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
 
     End Sub

@@ -28,7 +28,7 @@ Partial Public Class Form_Main_mali_a1
     ''' blocks: an exception skips the rest of its own block, but the outer steps after it still
     ''' run.
     ''' </summary>
-    Private Sub Form_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         گزارشدرآمدپایانهمودیانToolStripMenuItem1.Text = "ارسال درآمد به پایانه مودیان"
         SideBarPanelItem11.Text = "صورت های مالی"

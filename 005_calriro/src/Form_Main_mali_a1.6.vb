@@ -13,7 +13,7 @@ Partial Class Form_Main_mali_a1
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub تعریفمراکزهزینهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفمراکزهزینهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفمراکزهزینهToolStripMenuItem.Click
         If set_data.TestShow("اطلاعات پایه", "تعریف حساب وابسته") = False Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -25,7 +25,7 @@ Partial Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub بستنحسابهایموقتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub بستنحسابهایموقتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles بستنحسابهایموقتToolStripMenuItem.Click
         If set_data.TestShow("ثبت اسناد", "بستن حسابهای موقت") = False Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -39,7 +39,7 @@ Partial Class Form_Main_mali_a1
             Form_bastan_hasabSh.ShowDialog()
         End If
     End Sub
-    Private Sub سنداختتامیهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub سنداختتامیهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سنداختتامیهToolStripMenuItem.Click
 
         If set_data.TestShow("ثبت اسناد", "سند اختتامیه") = False Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
@@ -65,7 +65,7 @@ Partial Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub سندافتتاحیهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub سندافتتاحیهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندافتتاحیهToolStripMenuItem.Click
 
 
         If set_data.TestShow("ثبت اسناد", "سند افتتاحیه") = False Then Exit Sub
@@ -87,7 +87,7 @@ Partial Class Form_Main_mali_a1
 
     End Sub
 
-    Private Sub انتخابشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub انتخابشرکتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles انتخابشرکتToolStripMenuItem.Click
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -105,11 +105,11 @@ Partial Class Form_Main_mali_a1
 
     End Sub
 
-    Private Sub Form_Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
     End Sub
 
-    Private Sub ToolStripTextBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox1.Enter
         Me.ActiveControl = TextBox1
     End Sub
 End Class

@@ -12,7 +12,7 @@ Partial Public Class Form_Main_mali_a1
     ''' Opens the proposed-income form that fits the organisation type (NoeMali) and the year
     ''' (salmali). It stops first if the user lacks access or no fiscal year is chosen.
     ''' </summary>
-    Private Sub DaramadPishnahadi_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DaramadPishnahadi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaramadPishnahadi.Click
         If Not TestShow("بودجه نویسی", "پیش بینی درآمدها") Then
             Exit Sub
         End If
@@ -99,7 +99,7 @@ Partial Public Class Form_Main_mali_a1
     ''' A samat row flagged formatjadisabtbodjeOmrani='1' for this organisation's codes selects
     ''' Form_Budget_Omrani. Otherwise the form is chosen by type and year.
     ''' </summary>
-    Private Sub OmraniPishnahadi_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OmraniPishnahadi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OmraniPishnahadi.Click
         If Not TestShow("بودجه نویسی", "برآورد هزینه های عمرانی") Then
             Exit Sub
         End If
@@ -132,7 +132,7 @@ Partial Public Class Form_Main_mali_a1
             End If
         End If
     End Sub
-    Private Sub JariPishnahadi_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub JariPishnahadi_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles JariPishnahadi.Click
         If Not TestShow("بودجه نویسی", "برآورد هزینه های جاری") Then
             Exit Sub
         End If
@@ -166,7 +166,7 @@ Partial Public Class Form_Main_mali_a1
     ''' An approved budget can only be entered after a proposed budget is registered for this
     ''' organisation and year.
     ''' </summary>
-    Private Sub jariMosavab_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub jariMosavab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles jariMosavab.Click
         If Not TestShow("بودجه نویسی", "مصوب هزینه های جاری") Then
             Exit Sub
         End If
@@ -192,7 +192,7 @@ Partial Public Class Form_Main_mali_a1
             End If
         End If
     End Sub
-    Private Sub OmraniMosavab_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OmraniMosavab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OmraniMosavab.Click
         If Not TestShow("بودجه نویسی", "مصوب هزینه های عمرانی") Then
             Exit Sub
         End If
@@ -232,7 +232,7 @@ Partial Public Class Form_Main_mali_a1
     ''' Opens the overall approved-budget form, only once a proposed budget is registered for the
     ''' year.
     ''' </summary>
-    Private Sub Mosavabekolli_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Mosavabekolli_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mosavabekolli.Click
         If Not TestShow("بودجه نویسی", "ثبت بودجه مصوب") Then
             Exit Sub
         End If
@@ -254,7 +254,7 @@ Partial Public Class Form_Main_mali_a1
     ''' Amendments are gated by the sabt_motamem_p flag, not sabt_pishnahadi. A registered proposed
     ''' budget alone does not open this form.
     ''' </summary>
-    Private Sub MotamemDaramad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MotamemDaramad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MotamemDaramad.Click
         If Not TestShow("بودجه نویسی", "اصلاح و متمم مصوب درآمدها") Then
             Exit Sub
         End If

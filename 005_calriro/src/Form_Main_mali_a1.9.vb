@@ -3,7 +3,7 @@ Option Compare Text
 Partial Public Class Form_Main_mali_a1
     Inherits System.Windows.Forms.Form
 
-    Private Sub MotamemHazineJari_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MotamemHazineJari_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MotamemHazineJari.Click
         ' The permission check runs first, so a user without access gets no year or budget-stage
         ' message.
         If Not set_data.TestShow("بودجه نویسی", "اصلاح و متمم مصوب هزینه های جاری") Then Exit Sub
@@ -42,7 +42,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub MotamemHazineOmrani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MotamemHazineOmrani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MotamemHazineOmrani.Click
         If Not set_data.TestShow("بودجه نویسی", "اصلاح و متمم مصوب هزینه های عمرانی") Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -83,7 +83,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub ثبتبوجهپیشنهادیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ثبتبوجهپیشنهادیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ثبتبوجهپیشنهادیToolStripMenuItem.Click
         If Not set_data.TestShow("بودجه نویسی", "ثبت بوجه پیشنهادی") Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -95,7 +95,7 @@ Partial Public Class Form_Main_mali_a1
         Form_Budget_Mosavab1.Dispose()
     End Sub
 
-    Private Sub ثبتاصلاحومتممبودجهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ثبتاصلاحومتممبودجهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ثبتاصلاحومتممبودجهToolStripMenuItem.Click
         ' This handler has no fiscal-year text check. It is gated only by the budje_date row for
         ' id_salmali.
         If Not set_data.TestShow("بودجه نویسی", "ثبت اصلاح و متمم مصوب بودجه") Then Exit Sub
@@ -116,7 +116,7 @@ Partial Public Class Form_Main_mali_a1
 
     End Sub
 
-    Private Sub اصلاحومتممدرآمدهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub اصلاحومتممدرآمدهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles اصلاحومتممدرآمدهاToolStripMenuItem.Click
         If Not set_data.TestShow("بودجه نویسی", "اصلاح و متمم پیشنهادی درآمدها") Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -134,7 +134,7 @@ Partial Public Class Form_Main_mali_a1
         Form_Budget_Motamem_Daramad_p.Dispose()
     End Sub
 
-    Private Sub اصلاحومتمممصوبهزینههایجاریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub اصلاحومتمممصوبهزینههایجاریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles اصلاحومتمممصوبهزینههایجاریToolStripMenuItem.Click
         If Not set_data.TestShow("بودجه نویسی", "اصلاح و متمم پیشنهادی هزینه های جاری") Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -155,7 +155,7 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
-    Private Sub ثبتاصلاحومتمممصوببودجهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ثبتاصلاحومتمممصوببودجهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ثبتاصلاحومتمممصوببودجهToolStripMenuItem.Click
         If Not set_data.TestShow("بودجه نویسی", "ثبت اصلاح و متمم پیشنهادی بودجه") Then Exit Sub
         Dim tblCheck As New DataTable
         tblCheck = objDbfunctions.FunQry("select  date_pishnahadi from budje_date where sabt_mosavab='1' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & id_salmali & "", ClsFunction.DataType.DataTable)
@@ -169,7 +169,7 @@ Partial Public Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub اصلاحومتمممصوبهزینههایعمرانیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub اصلاحومتمممصوبهزینههایعمرانیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles اصلاحومتمممصوبهزینههایعمرانیToolStripMenuItem.Click
         If Not set_data.TestShow("بودجه نویسی", "اصلاح و متمم پیشنهادی هزینه های عمرانی") Then Exit Sub
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -206,36 +206,36 @@ Partial Public Class Form_Main_mali_a1
     End Sub
 
 
-    Private Sub ToolStripTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox1.TextChanged
         ' The status label mirrors the trimmed text of ToolStripTextBox1 on every change.
         ToolStripStatusLabel1.Text = Trim(ToolStripTextBox1.Text)
     End Sub
 
-    Private Sub ToolStripTextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox2.TextChanged
 
     End Sub
 
-    Private Sub ToolStripTextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox3.TextChanged
 
     End Sub
 
-    Private Sub ToolStripTextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox5.TextChanged
 
     End Sub
 
-    Private Sub ToolStripTextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripTextBox4.TextChanged
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
 
     End Sub
 
-    Private Sub انتخابعکسپسزمینهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub انتخابعکسپسزمینهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles انتخابعکسپسزمینهToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub ثبتاسنادToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ثبتاسنادToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ثبتاسنادToolStripMenuItem.Click
 
     End Sub
 End Class

@@ -30,7 +30,7 @@ Partial Public Class Form_Main_mali_a1
     ''' </summary>
     Public Function IsConnectionAvailable() As Boolean
         Dim con As New SqlConnection
-        con.ConnectionString = "server=203.0.113.25 ; database=CalriRoCentral ;user id =<db_user> ; password=<db_password> "
+        con.ConnectionString = "server=" & CentralServer & " ; database=CalriRoCentral ;user id =<db_user> ; password=<db_password> "
         Try
             con.Open()
         Catch ex As Exception
@@ -60,7 +60,7 @@ Partial Public Class Form_Main_mali_a1
             Dim con As New SqlConnection
             ' This connection allows 120 seconds to connect, while the probe in
             ' IsConnectionAvailable uses the SqlClient default of 15 seconds.
-            con.ConnectionString = "server=203.0.113.25 ; database=CalriRoCentral ;user id =<db_user> ; password=<db_password> ;connection timeout=120"
+            con.ConnectionString = "server=" & CentralServer & " ; database=CalriRoCentral ;user id =<db_user> ; password=<db_password> ;connection timeout=120"
 
             Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(con)
                 bulkCopy.DestinationTableName = "dbo.Sanad"

@@ -12,7 +12,7 @@ Partial Public Class Form_Tanzimat1
             Exit Sub
         End If
         Dim Conic As SqlConnection
-        Conic = New SqlConnection("server=203.0.113.10 ; database=WebSite_Fensaro ;user id =YOUR_DB_USER ; password=YOUR_DB_PASSWORD ")
+        Conic = New SqlConnection("server=" & Form_Main_mali_a1.SamaneHost & " ; database=WebSite_Fensaro ;user id =YOUR_DB_USER ; password=YOUR_DB_PASSWORD ")
         Try
             Conic.Open()
         Catch ex As Exception
