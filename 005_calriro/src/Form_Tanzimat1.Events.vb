@@ -1,0 +1,134 @@
+﻿Option Compare Text
+
+' Handlers of the settings window that nothing joined, written after its other settings handlers:
+' a check box saves its samat flag when clicked or toggled with Space (the columns db_m_show reads
+' them from), a list saves its index when the choice changes, the signer boxes move Enter/Down to
+' the next box and Up to the previous one (t1, ComboBox3, t2, t3, t4, t5, as they stand on the form).
+Partial Public Class Form_Tanzimat1
+    Inherits System.Windows.Forms.Form
+
+    ' Writes one samat setting of this unit; column is one of the names below, never user text.
+    Private Sub SaveSamat(ByVal column As String, ByVal value As Object)
+        Dim cmdup As New System.Data.SqlClient.SqlCommand
+        cmdup.Connection = ClsFunction.setcon()
+        cmdup.CommandText = " update samat set " & column & "=@value where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        cmdup.Parameters.AddWithValue("@value", value)
+        AddSamatKeyParameters(cmdup)
+        cmdup.CommandType = CommandType.Text
+        Try
+            cmdup.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub CheckBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
+        SaveSamat("new_sanad", CheckBox2.Checked)
+    End Sub
+
+    Private Sub CheckBox2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox2.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("new_sanad", CheckBox2.Checked)
+    End Sub
+
+    Private Sub CheckBox15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox15.Click
+        SaveSamat("CopySharhAsRadifGabl", CheckBox15.Checked)
+    End Sub
+
+    Private Sub CheckBox15_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox15.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("CopySharhAsRadifGabl", CheckBox15.Checked)
+    End Sub
+
+    Private Sub CheckBox16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox16.Click
+        SaveSamat("NomayeshShomareSanadDarChap", CheckBox16.Checked)
+    End Sub
+
+    Private Sub CheckBox16_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox16.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("NomayeshShomareSanadDarChap", CheckBox16.Checked)
+    End Sub
+
+    Private Sub CheckBox17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox17.Click
+        SaveSamat("NomayeshSotonNameHesabDarSanad", CheckBox17.Checked)
+    End Sub
+
+    Private Sub CheckBox17_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox17.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("NomayeshSotonNameHesabDarSanad", CheckBox17.Checked)
+    End Sub
+
+    Private Sub CheckBox18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox18.Click
+        SaveSamat("copyradifchek", CheckBox18.Checked)
+    End Sub
+
+    Private Sub CheckBox18_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox18.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("copyradifchek", CheckBox18.Checked)
+    End Sub
+
+    Private Sub CheckBox19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox19.Click
+        SaveSamat("DateDarGozaresh", CheckBox19.Checked)
+    End Sub
+
+    Private Sub CheckBox19_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox19.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("DateDarGozaresh", CheckBox19.Checked)
+    End Sub
+
+    Private Sub CheckBox20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox20.Click
+        SaveSamat("formatjadisabtbodjeOmrani", CheckBox20.Checked)
+    End Sub
+
+    Private Sub CheckBox20_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox20.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("formatjadisabtbodjeOmrani", CheckBox20.Checked)
+    End Sub
+
+    Private Sub CheckBox13_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox13.KeyUp
+        If e.KeyCode = Keys.Space Then SaveSamat("sabtdaramad", CheckBox13.Checked)
+    End Sub
+
+    ' As CheckBox11 does, this flag is saved whenever it changes.
+    Private Sub CheckBox12_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
+        SaveSamat("ChapDarvaghSanadHazine", CheckBox12.Checked)
+    End Sub
+
+    Private Sub ComboBox17_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox17.SelectedIndexChanged
+        SaveSamat("formatgabzanbar", ComboBox17.SelectedIndex)
+    End Sub
+
+    Private Sub ComboBox18_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox18.SelectedIndexChanged
+        SaveSamat("formatsoratmajles", ComboBox18.SelectedIndex)
+    End Sub
+
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابToolStripMenuItem.Click
+        Form_tarif_hasab.ShowDialog()
+    End Sub
+
+    Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then ComboBox3.Focus()
+    End Sub
+
+    Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then t2.Focus()
+        If e.KeyCode = Keys.Up Then t1.Focus()
+    End Sub
+
+    Private Sub t2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t2.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then t3.Focus()
+        If e.KeyCode = Keys.Up Then ComboBox3.Focus()
+    End Sub
+
+    Private Sub t3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t3.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then t4.Focus()
+        If e.KeyCode = Keys.Up Then t2.Focus()
+    End Sub
+
+    Private Sub t4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t4.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then t5.Focus()
+        If e.KeyCode = Keys.Up Then t3.Focus()
+    End Sub
+
+    Private Sub t5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyDown
+        If e.KeyCode = Keys.Enter Then sabt()
+        If e.KeyCode = Keys.Up Then t4.Focus()
+    End Sub
+
+End Class
