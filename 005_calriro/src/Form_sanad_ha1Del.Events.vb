@@ -1,0 +1,33 @@
+Option Compare Text
+
+' Handlers of the deleted-voucher window that nothing joined: the header boxes move on with Enter
+' or Down (voucher number, date, narration, then the lines) as the date box does, the print
+' preview button runs print(0) (the preview; the print button runs print(1)), and the attachment
+' button opens the attachment form as Form_soratvazyat does, for vouchers (its default kind, "0").
+Partial Public Class Form_sanad_ha1Del
+    Inherits System.Windows.Forms.Form
+
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBox2.Focus()
+    End Sub
+
+    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then Me.ActiveControl = DataGridView1
+        If e.KeyCode = Keys.Up Then TextBox2.Focus()
+    End Sub
+
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
+        print(0)
+    End Sub
+
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
+        If Val(TextBox5.Text) = 0 And Val(TextBox4.Text) = 0 Then
+            Pmsgbox.ShowMessage(1, "سند فوق خالی می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Else
+            Form_zamayemS1.Noe = "0"
+            Form_zamayemS1.code_s = Val(TextBox1.Text)
+            Form_zamayemS1.ShowDialog()
+            Form_zamayemS1.Dispose()
+        End If
+    End Sub
+End Class

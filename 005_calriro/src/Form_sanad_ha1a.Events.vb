@@ -1,0 +1,243 @@
+Option Compare Text
+Imports System.Data.SqlClient
+
+' Handlers of the voucher window that nothing joined, written after the same controls of its
+' sibling Form_sanad_ha1Del (toolbar buttons, the total boxes handing focus to the grid, pasting a
+' copied voucher, copying the difference into a line) and after Form_sorataglam2's line menu
+' (insert and delete a line), on this form's tables sanad2 / sanad2markazhazine and its grid
+' (amounts in columns 5 and 6, line key r in column 18).
+Partial Public Class Form_sanad_ha1a
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
+        If Val(TextBox5.Text) = 0 And Val(TextBox4.Text) = 0 Then
+            Pmsgbox.ShowMessage(1, "سند فوق خالی می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Else
+            Form_sanadmadark.code_s = CInt(Val(TextBox1.Text))
+            Form_sanadmadark.noe = 1
+            Form_sanadmadark.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
+        Shell("calc.exe", AppWinStyle.NormalFocus)
+    End Sub
+
+    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        TextBox1.Text = " "
+        TextBox1.Clear()
+        If bastab_hasab.test = False Then Form_darj_sanad_khali1.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        TextBox1.Text = " "
+        TextBox1.Clear()
+        If bastab_hasab.test = False Then Form_shomaregozari_asnad1.ShowDialog()
+    End Sub
+
+    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton15.Click
+        Try
+            If (DataGridView1.Rows.Count < 1) Then
+                Pmsgbox.ShowMessage(1, "لطفا سند مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox1.Focus()
+                Exit Sub
+            End If
+            Form_entakhab_shand_aCopy.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ' The totals are computed; focus goes on to the lines.
+    Private Sub TextBox11_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox11.Enter, TextBox4.Enter, TextBox5.Enter, TextBoxX1.Enter
+        Me.ActiveControl = DataGridView1
+    End Sub
+
+    Private Sub تToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تToolStripMenuItem.Click
+        Form_tarif_hasab.ShowDialog()
+    End Sub
+
+    ''' <summary>Copies the current line, for جایگذاری سطر to paste.</summary>
+    Private Sub کپیسطرToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles کپیسطرToolStripMenuItem.Click
+        If set_data.TestDastrasi("ثبت اسناد", "سند حسابداری", "کپی و جایگذاری") = False Then Exit Sub
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        copy_code_s = 0
+        copy_r = -1
+        If DataGridView1.Rows.Count < 1 Or Trim(TextBox1.Text) = "" Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        copy_r = Val(DataGridView1.CurrentRow.Cells(18).Value.ToString)
+        copy_code_s = Val(TextBox1.Text)
+        copy_salmali = set_data.id_salmali
+        copy_codedy = set_data.code_dy
+        copy_codeda = set_data.code_da
+    End Sub
+
+    ''' <summary>Pastes every line of the voucher CopyToolStripButton copied after this voucher's lines.</summary>
+    Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
+        If set_data.TestDastrasi("ثبت اسناد", "سند حسابداری", "کپی و جایگذاری") = False Then Exit Sub
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If CheckBox2.Checked = True Then
+            Pmsgbox.ShowMessage(1, "سند شماره " + TextBox1.Text + " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If DataGridView1.Rows.Count < 1 Or Trim(TextBox1.Text) = "" Or copy_code_s < 1 Or copy_r > 0 Then Exit Sub
+        Dim src As New SqlCommand("select * from sanad2 where code_s=@code_s and salmali=@salmali and code_da=@code_da and code_dy=@code_dy order by r", ClsFunction.setcon())
+        src.Parameters.AddWithValue("@code_s", copy_code_s)
+        src.Parameters.AddWithValue("@salmali", copy_salmali)
+        src.Parameters.AddWithValue("@code_da", copy_codeda)
+        src.Parameters.AddWithValue("@code_dy", copy_codedy)
+        Dim dt As DataTable = FillTable(src)
+        Dim top As DataTable = SanadTable("select max(r) from sanad2 where code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@code_s", Val(TextBox1.Text))
+        Dim maxr As Integer = If(top.Rows.Count > 0, CInt(Val(top.Rows(0)(0).ToString)), 0)
+        If dt.Rows.Count < 1 Or maxr < 1 Then Exit Sub
+        For i As Integer = 0 To dt.Rows.Count - 1
+            Dim s As DataRow = dt.Rows(i)
+            ' An account missing from this year's chart is pasted without its codes, as the sibling does.
+            Dim known As Boolean = SanadTable("select code_h from code_hasab where code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
+                                              "@g", Val(s("code_g").ToString), "@k", Val(s("code_k").ToString), "@m", Val(s("code_m").ToString), "@t", Val(s("code_t").ToString), "@t2", Val(s("code_t2").ToString)).Rows.Count > 0
+            Dim cm1 As New SqlCommand("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,code_t2,code_goroh,code_zirgoroh,code_m1,code_m2,code_m3,Ersal)" &
+                                      " values (@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,0,@code_a,@code_sh,@code_b,@code_da,@code_dy,0,@code_t2,@code_goroh,@code_zirgoroh,@code_m1,@code_m2,@code_m3,0)", ClsFunction.setcon())
+            AddSanadFilter(cm1)
+            cm1.Parameters.AddWithValue("@code_s", Val(TextBox1.Text))
+            cm1.Parameters.AddWithValue("@r", maxr + i + 1)
+            cm1.Parameters.AddWithValue("@code_h", If(known, Trim(s("code_h").ToString), ""))
+            For Each c As String In New String() {"code_g", "code_k", "code_m", "code_t", "code_mh", "code_t2", "code_goroh", "code_zirgoroh", "code_m1", "code_m2", "code_m3"}
+                cm1.Parameters.AddWithValue("@" & c, If(known, Val(s(c).ToString), 0))
+            Next
+            cm1.Parameters.AddWithValue("@code_h_m", If(known, Trim(s("code_h_m").ToString), ""))
+            cm1.Parameters.AddWithValue("@sharh_articl", Trim(s("sharh_articl").ToString))
+            cm1.Parameters.AddWithValue("@mab_bad", CDec(Val(s("mab_bad").ToString)))
+            cm1.Parameters.AddWithValue("@mab_bas", CDec(Val(s("mab_bas").ToString)))
+            Try
+                cm1.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            Dim mh As New SqlCommand("insert into sanad2markazhazine select salmali, @code_s as code_s, @r as r, code_a, code_sh, code_b, code_da, code_dy, code_goroh, code_zirgoroh, mab, code_m1, code_m2, code_m3 from sanad2markazhazine" &
+                                     " where code_s=@src and salmali=@src_salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and r=@src_r", ClsFunction.setcon())
+            AddSanadFilter(mh)
+            mh.Parameters.AddWithValue("@code_s", Val(TextBox1.Text))
+            mh.Parameters.AddWithValue("@r", maxr + i + 1)
+            mh.Parameters.AddWithValue("@src", copy_code_s)
+            mh.Parameters.AddWithValue("@src_salmali", copy_salmali)
+            mh.Parameters.AddWithValue("@src_r", Val(s("r").ToString))
+            Try
+                mh.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+        Next
+        db_show()
+        sabt1()
+    End Sub
+
+    ''' <summary>Inserts an empty line above the current one.</summary>
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If CheckBox2.Checked = True Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim r As Integer = Val(DataGridView1.CurrentRow.Cells(18).Value.ToString)
+        Dim y As Integer = DataGridView1.CurrentRow.Index
+        SanadTable("update sanad2 set r=r+1 where r>=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+        SanadTable("update sanad2markazhazine set r=r+1 where r>=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+        SanadTable("insert into sanad2 (salmali,code_s,r,mab_bad,mab_bas,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,sharh_articl,Ersal)" &
+                   " values (@salmali,@code_s,@r,0,0,0,@code_a,@code_sh,@code_b,@code_da,@code_dy,0,@sharh_articl,0)",
+                   "@code_s", Val(TextBox1.Text), "@r", r, "@sharh_articl", IIf(CopySharhKoli, Trim(TextBox3.Text), ""))
+        db_show()
+        Try
+            DataGridView1.CurrentCell = DataGridView1.Rows(y).Cells(1)
+        Catch ex As Exception
+        End Try
+        enter_moshkhat()
+    End Sub
+
+    ''' <summary>Deletes the current line after asking.</summary>
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If CheckBox2.Checked = True Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        If Pmsgbox.ShowMessage(1, " آیا می خواهید ردیف شماره" & DataGridView1.CurrentRow.Cells(0).Value & " حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.YesNo) <> DialogResult.Yes Then Exit Sub
+        Dim r As Integer = Val(DataGridView1.CurrentRow.Cells(18).Value.ToString)
+        SanadTable("delete from sanad2 where r=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+        SanadTable("delete from sanad2markazhazine where r=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+        db_show()
+        sabt1()
+    End Sub
+
+    Private Sub کپیمبلغاختلافبهبدهکارسطرToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles کپیمبلغاختلافبهبدهکارسطرToolStripMenuItem.Click
+        CopyEkhtelaf(5)
+    End Sub
+
+    Private Sub کپیمبلغاختلافبهبستانکارسطرToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles کپیمبلغاختلافبهبستانکارسطرToolStripMenuItem.Click
+        CopyEkhtelaf(6)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the voucher's difference (TextBox11) into the debit (5) or credit (6) cell of the current
+    ''' line, when that line has no amount and was not made from another document, and saves the line.
+    ''' </summary>
+    Private Sub CopyEkhtelaf(ByVal cell As Integer)
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        Try
+            If CheckBox2.Checked = False Then
+                If DataGridView1.Rows.Count > 0 Then
+                    If Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString) <> "" Then
+                        Pmsgbox.ShowMessage(1, "ردیف فوق بصورت اتوماتیک ایجاد شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
+                    End If
+                    If Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0 Or Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 0 Then
+                        Pmsgbox.ShowMessage(1, "ردیف فوق دارای مبلغ می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
+                    End If
+                    Dim d As Integer = DataGridView1.CurrentCell.RowIndex
+                    DataGridView1.CurrentRow.Cells(cell).Value = Math.Abs(Val(TextBox11.Text.Trim.Replace(",", "")))
+                    sabt2()
+                    db_show()
+                    Try
+                        DataGridView1.CurrentCell = DataGridView1.Rows(d).Cells(cell)
+                    Catch ex As Exception
+                    End Try
+                End If
+            Else
+                Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
+        Catch ex As Exception
+        End Try
+        sabt1()
+        enter_moshkhat()
+    End Sub
+    ' The voucher number loads as it is typed (TextChanged); Enter or Down moves on to the date.
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBox2.Focus()
+    End Sub
+
+End Class
