@@ -30,4 +30,10 @@ Partial Public Class Form_sanad_ha1Del
             Form_zamayemS1.Dispose()
         End If
     End Sub
+
+    ' The keys the toolbar names: F7 the print preview, F8 taking the posting back.
+    Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, BindingNavigator1.KeyUp
+        If e.KeyCode = Keys.F7 Then print(0)
+        If e.KeyCode = Keys.F8 Then b_sabt()
+    End Sub
 End Class

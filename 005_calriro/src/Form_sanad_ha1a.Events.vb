@@ -240,4 +240,40 @@ Partial Public Class Form_sanad_ha1a
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBox2.Focus()
     End Sub
 
+    ' The keys the toolbar names: F7 the print preview, F8 taking the posting back.
+    Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, BindingNavigator1.KeyUp
+        If e.KeyCode = Keys.F7 Then print(0)
+        If e.KeyCode = Keys.F8 Then b_sabt()
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        b_sabt()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the posted mark off the shown voucher (sabt_m back to 0), as Form_bargash_sabt_asnad does for
+    ''' a batch: only with the right to edit vouchers, and only a voucher not reviewed, approved or
+    ''' finally posted; then the national system is told, as after posting.
+    ''' </summary>
+    Private Sub b_sabt()
+        If Val(TextBox1.Text) = 0 Then Exit Sub
+        If Not set_data.TestDastrasi("ثبت اسناد", "سند حسابداری", "اصلاح") Then Exit Sub
+        If CheckBox2.Checked = False Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Const key As String = " code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        If SanadTable("select code_s from sanad1 where sabt_m=1 and barasi=0 and tayid=0 and sabt_g<>1 and" & key, "@code_s", Val(TextBox1.Text)).Rows.Count < 1 Then
+            Pmsgbox.ShowMessage(1, "برگشت ثبت سند شماره " & TextBox1.Text & " امکان پذیر نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید سند شماره " & TextBox1.Text & " برگشت ثبت داده شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        SanadTable("update sanad1 set sabt_m=0 where" & key, "@code_s", Val(TextBox1.Text))
+        CheckBox2.Checked = False
+        ComboBox1.Enabled = True
+        Dim kol As New Form_Main_mali_a1.MyDetailSanad
+        kol.code_s = "" : kol.salmali = "" : kol.code_da = "" : kol.code_dy = "" : kol.code_a = "" : kol.code_sh = "" : kol.code_b = ""
+        check_mostanadat_sanad(kol)
+    End Sub
+
 End Class
