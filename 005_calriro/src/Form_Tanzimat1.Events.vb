@@ -131,4 +131,50 @@ Partial Public Class Form_Tanzimat1
         If e.KeyCode = Keys.Up Then t4.Focus()
     End Sub
 
+    ' The signer code box: as the list's row is entered (DataGridView2_CellEnter) or a code is typed,
+    ' the signer with that code is shown in the boxes sabt saves from.
+    Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
+        If Val(t1.Text) = 0 Then Exit Sub
+        Dim dt As New DataTable
+        Try
+            Using cmd As New System.Data.SqlClient.SqlCommand("select amzakonade,semat,name,date_as,date_ta,AsKarbar,AsEmza from amzakonadegan where code=@code and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+                cmd.Parameters.AddWithValue("@code", Trim(t1.Text))
+                AddCodeParameters(cmd)
+                Using da As New System.Data.SqlClient.SqlDataAdapter(cmd)
+                    da.Fill(dt)
+                End Using
+            End Using
+        Catch ex As Exception
+        End Try
+        If dt.Rows.Count < 1 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0)
+        ComboBox3.Text = Trim(r("amzakonade").ToString)
+        t2.Text = Trim(r("semat").ToString)
+        t3.Text = Trim(r("name").ToString)
+        t4.Text = Trim(r("date_as").ToString)
+        t5.Text = Trim(r("date_ta").ToString)
+        Try
+            Ch_1.Checked = CBool(r("AsKarbar"))
+        Catch ex As Exception
+            Ch_1.Checked = False
+        End Try
+        Try
+            ComboBox16.SelectedIndex = CInt(Val(r("AsEmza").ToString))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ' The validity dates are typed as digits and shown as year/month/day, as the other date boxes do.
+    Private Sub t4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t4.TextChanged
+        If Trim(t4.Text) = "" Then Exit Sub
+        t4.Text = Format(Val(Replace(t4.Text, "/", "")), "####/##/##")
+        t4.SelectionStart = Len(t4.Text)
+    End Sub
+
+    Private Sub t5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t5.TextChanged
+        If Trim(t5.Text) = "" Then Exit Sub
+        t5.Text = Format(Val(Replace(t5.Text, "/", "")), "####/##/##")
+        t5.SelectionStart = Len(t5.Text)
+    End Sub
+
 End Class
