@@ -340,4 +340,11 @@ Partial Public Class Form_Main_mali_a1
         ErsalFensaro()
     End Sub
 
+    ' "در باره ما": the suite's About window, as Fensaro's main window and Bravara's open it.
+    Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دربارهماToolStripMenuItem.Click
+        Dim A As New Fensaro.Frm_darbare
+        A.ShowDialog()
+        A.Dispose()
+    End Sub
+
 End Class
