@@ -245,7 +245,7 @@ Partial Public Class Form_Tanzimat1
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
 
 
     End Sub
@@ -510,7 +510,7 @@ Partial Public Class Form_Tanzimat1
         hrm.ExecuteNonQuery()
     End Sub
 
-    Private Sub Ch5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Ch5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ch5.Click
         Dim hrm As New SqlCommand
         hrm.Connection = ClsFunction.setcon()
         hrm.CommandText = " update samat set EmzaSanad=@EmzaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -524,7 +524,7 @@ Partial Public Class Form_Tanzimat1
         hrm.ExecuteNonQuery()
     End Sub
 
-    Private Sub Ch5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Ch5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Ch5.KeyUp
         If e.KeyCode = Keys.Space Then
             Dim hrm As New SqlCommand
             hrm.Connection = ClsFunction.setcon()

@@ -19,7 +19,7 @@ Partial Public Class Form_Tanzimat1
     ''' <summary>
     ''' Saves the flag to the current company's samat row as soon as the box is clicked.
     ''' </summary>
-    Private Sub C6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C6.Click
         Dim Cmd3 As New SqlClient.SqlCommand
         Cmd3.Connection = setcon()
         Cmd3.CommandText = " update samat set TakrarArtiklSanad=@TakrarArtiklSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -32,7 +32,7 @@ Partial Public Class Form_Tanzimat1
     ''' Saves again when Space toggles the box from the keyboard. The update only writes the current
     ''' Checked state, so running it more than once leaves the same row.
     ''' </summary>
-    Private Sub C6_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub C6_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C6.KeyUp
         If e.KeyCode = Keys.Space Then
             Dim Cmd3 As New SqlClient.SqlCommand
             Cmd3.Connection = setcon()
@@ -47,7 +47,7 @@ Partial Public Class Form_Tanzimat1
     ''' C11, C12 and CheckBox15 are mutually exclusive: checking one clears the other two.
     ''' Unchecking one leaves the others as they are.
     ''' </summary>
-    Private Sub C11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C11.Click
         If C11.Checked Then
             C12.Checked = False
             CheckBox15.Checked = False
@@ -68,7 +68,7 @@ Partial Public Class Form_Tanzimat1
     ''' Keyboard path for C11. It repeats the exclusivity step and the three-column update from the
     ''' Click handler.
     ''' </summary>
-    Private Sub C11_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub C11_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C11.KeyUp
         If e.KeyCode = Keys.Space Then
             If C11.Checked Then
                 C12.Checked = False
@@ -88,7 +88,7 @@ Partial Public Class Form_Tanzimat1
     ''' <summary>
     ''' Mirror of C11_Click with the roles of C11 and C12 swapped.
     ''' </summary>
-    Private Sub C12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C12.Click
         If C12.Checked Then
             C11.Checked = False
             CheckBox15.Checked = False
@@ -103,7 +103,7 @@ Partial Public Class Form_Tanzimat1
         Cmd3.CommandType = CommandType.Text
         Cmd3.ExecuteNonQuery()
     End Sub
-    Private Sub C12_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub C12_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C12.KeyUp
         If e.KeyCode = Keys.Space Then
             If C12.Checked Then
                 C11.Checked = False
@@ -121,7 +121,7 @@ Partial Public Class Form_Tanzimat1
         End If
     End Sub
 
-    Private Sub c7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub c7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c7.Click
         Dim Cmd3 As New SqlClient.SqlCommand
         Cmd3.Connection = setcon()
         Cmd3.CommandText = " update samat set KontrolSabtDaramadha=@KontrolSabtDaramadha where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -130,7 +130,7 @@ Partial Public Class Form_Tanzimat1
         Cmd3.CommandType = CommandType.Text
         Cmd3.ExecuteNonQuery()
     End Sub
-    Private Sub c7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub c7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c7.KeyUp
         If e.KeyCode = Keys.Space Then
             Dim Cmd3 As New SqlClient.SqlCommand
             Cmd3.Connection = setcon()
@@ -239,7 +239,7 @@ Partial Public Class Form_Tanzimat1
     ''' Stores SelectedIndex. C10, ComboBox10 and ComboBox11 do the same, so their item order must
     ''' stay in step with the saved codes.
     ''' </summary>
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
         Dim Cmd6 As New SqlClient.SqlCommand
         Cmd6.Connection = setcon()
         Cmd6.CommandText = " update samat set FormatSanadhazine=@FormatSanadhazine where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -323,7 +323,7 @@ Partial Public Class Form_Tanzimat1
     ''' Stores 1, 2 or 3 for the first three items and 0 for anything else. This is one higher than
     ''' SelectedIndex, unlike the other lists on this form.
     ''' </summary>
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         Dim f As Integer
         Dim Cmd31 As New SqlClient.SqlCommand
         Cmd31.Connection = setcon()
@@ -390,7 +390,7 @@ Partial Public Class Form_Tanzimat1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub C10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C10.SelectedIndexChanged
         Dim Cmd6 As New SqlClient.SqlCommand
         Cmd6.Connection = setcon()
         Cmd6.CommandText = " update samat set NoeChapFish=@NoeChapFish where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -403,7 +403,7 @@ Partial Public Class Form_Tanzimat1
     ''' Scaling is kept per fiscal year in sal_mali, keyed by id_salmali plus the company codes. It
     ''' also updates TagsimArgam and ArgaBe for the rest of the session.
     ''' </summary>
-    Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
         Dim Cmd6 As New SqlClient.SqlCommand
         Cmd6.Connection = setcon()
         Cmd6.CommandText = " update sal_mali set TabileArgamBeMelion=@TabileArgamBeMelion where  code=@code  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -431,7 +431,7 @@ Partial Public Class Form_Tanzimat1
             ArgaBe = "(ارقام به ریال)"
         End If
     End Sub
-    Private Sub ComboBox10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox10_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox10.SelectedIndexChanged
         Dim Cmd6 As New SqlClient.SqlCommand
         Cmd6.Connection = setcon()
         Cmd6.CommandText = " update samat set FormaResidChek=@FormaResidChek where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -440,7 +440,7 @@ Partial Public Class Form_Tanzimat1
         Cmd6.CommandType = CommandType.Text
         Cmd6.ExecuteNonQuery()
     End Sub
-    Private Sub ComboBox11_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox11_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox11.SelectedIndexChanged
         Dim Cmd6 As New SqlClient.SqlCommand
         Cmd6.Connection = setcon()
         Cmd6.CommandText = " update samat set sabtdaramad=@sabtdaramad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"

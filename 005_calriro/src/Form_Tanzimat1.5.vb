@@ -99,7 +99,7 @@ Partial Public Class Form_Tanzimat1
         End Try
 
     End Function
-    Private Sub CheckBox8_KeyUp_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox8_KeyUp_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox8.KeyUp
         If e.KeyCode = Keys.Space Then
             Dim cmdi As New SqlClient.SqlCommand
             cmdi.Connection = ClsFunction.setcon()
@@ -118,7 +118,7 @@ Partial Public Class Form_Tanzimat1
         End If
     End Sub
 
-    Private Sub CheckBox8_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox8_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox8.Click
         Dim cmdi As New SqlClient.SqlCommand
         cmdi.Connection = ClsFunction.setcon()
         cmdi.CommandText = " update samat set PakupVaSanad=@PakupVaSanad where code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
@@ -133,7 +133,7 @@ Partial Public Class Form_Tanzimat1
 
     End Sub
 
-    Private Sub CheckBox9_KeyUp_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub CheckBox9_KeyUp_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CheckBox9.KeyUp
         If e.KeyCode = Keys.Space Then
             Dim cmdi As New SqlClient.SqlCommand
             cmdi.Connection = ClsFunction.setcon()

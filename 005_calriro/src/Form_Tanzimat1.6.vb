@@ -24,7 +24,7 @@ Partial Public Class Form_Tanzimat1
     ''' Saves the date-control option for the current unit only. If no row matches the five codes,
     ''' nothing is updated and no error is raised.
     ''' </summary>
-    Private Sub CheckBox9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.Click
 
         Dim cmdup As New SqlCommand
 
@@ -500,7 +500,7 @@ Partial Public Class Form_Tanzimat1
                                   MsgBoxStyle.OkOnly)
     End Sub
 
-    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
 
     End Sub
 
@@ -561,7 +561,7 @@ Partial Public Class Form_Tanzimat1
         cmdup.ExecuteNonQuery()
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
 
     End Sub
 

@@ -104,7 +104,7 @@ Partial Public Class Form_sanad_ha1Del
         End If
     End Sub
 
-    Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX1.TextChanged
 
     End Sub
 

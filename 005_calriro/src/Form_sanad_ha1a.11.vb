@@ -10,7 +10,7 @@ Partial Public Class Form_sanad_ha1a
         print(1)
 
     End Sub
-    Private Sub دفترحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub دفترحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دفترحسابToolStripMenuItem.Click
         ' Nothing opens while Form_Show_Dafater is on screen.
         If Form_Show_Dafater.Visible Then
             Exit Sub
@@ -42,7 +42,7 @@ Partial Public Class Form_sanad_ha1a
             End If
         End If
     End Sub
-    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
 
         If Form_Show_Dafater.Visible Then
             Exit Sub
@@ -90,7 +90,7 @@ Partial Public Class Form_sanad_ha1a
 
     End Sub
 
-    Private Sub مشخصاتچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub مشخصاتچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مشخصاتچکToolStripMenuItem.Click
 
         ' Proceeds when sh is set, or when the row has a positive amount in cell 6, passes
         ' TestShartBank and has a code in cell 11.
@@ -187,7 +187,7 @@ Partial Public Class Form_sanad_ha1a
 
         End If
     End Sub
-    Private Sub چاپچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub چاپچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپچکToolStripMenuItem.Click
         ' Cheques print only for a voucher whose CheckBox2 is checked.
         If CheckBox2.Checked = False Then
             Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -209,7 +209,7 @@ Partial Public Class Form_sanad_ha1a
     End Sub
 
 
-    Private Sub تعریفدستهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفدستهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفدستهچکToolStripMenuItem.Click
 
         ' Follows the main form's menu item, so this opens only when that item is enabled.
         If sh = True And Form_Main_mali_a1.تعریفدستهچکToolStripMenuItem.Enabled Then
@@ -266,7 +266,7 @@ Partial Public Class Form_sanad_ha1a
         End If
     End Sub
 
-    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
 
 
         Try
@@ -300,7 +300,7 @@ Partial Public Class Form_sanad_ha1a
         End If
     End Sub
 
-    Private Sub DataGridView1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DataGridView1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DataGridView1.KeyPress
         ' Asc of Escape is 27, the value of Keys.Escape.
         If Asc(e.KeyChar) = Keys.Escape Then
             db_show()
@@ -308,7 +308,7 @@ Partial Public Class Form_sanad_ha1a
     End Sub
 
 
-    Private Sub TextBoxX2_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TextBoxX2_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxX2.TextChanged
         ' Digits are regrouped on every change; e.g. "1234567" becomes "1,234,567". Commas are
         ' stripped first so an already formatted value is not misread.
         TextBoxX2.Text = Format(CDec(Replace(TextBoxX2.Text, ",", "")), "###,###,###,###,###,###,###,###")

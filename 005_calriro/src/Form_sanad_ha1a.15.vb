@@ -103,7 +103,7 @@ Partial Public Class Form_sanad_ha1a
     ''' TestShartBank passes. On failure or any exception, only the codes and TextBox1/TextBox2 are
     ''' reset, and the dialog always opens.
     ''' </summary>
-    Private Sub مروردستهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub مروردستهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مروردستهچکToolStripMenuItem.Click
         Try
             If TestShartBank() Then
                 Form_Morore_Daste_Cheka.code_g = Val(Me.DataGridView1.CurrentRow.Cells(8).Value.ToString())
@@ -158,10 +158,10 @@ Partial Public Class Form_sanad_ha1a
         Return value.Replace("'", "''")
     End Function
 
-    Private Sub TextBoxX4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxX4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX4.TextChanged
     End Sub
 
-    Private Sub DataGridView1_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellLeave
         Try
 
         Catch ex As Exception

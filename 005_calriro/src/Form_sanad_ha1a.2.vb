@@ -7,7 +7,7 @@ Partial Public Class Form_sanad_ha1a
         ' ShowDialog blocks this form until the search dialog closes.
         Form_search_sanad.ShowDialog()
     End Sub
-    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
         Form_Search_Hesab.ShowDialog()
     End Sub
 

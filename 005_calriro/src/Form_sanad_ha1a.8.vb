@@ -4,7 +4,7 @@ Partial Public Class Form_sanad_ha1a
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         Try
             DataGridView1.EndEdit()
         Catch ex As Exception
@@ -46,7 +46,7 @@ Partial Public Class Form_sanad_ha1a
     End Sub
 
 
-    Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX1.TextChanged
     End Sub
 
     Private Sub جایگذاریسطرToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles جایگذاریسطرToolStripMenuItem.Click
