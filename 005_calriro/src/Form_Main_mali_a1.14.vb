@@ -27,7 +27,7 @@ Partial Public Class Form_Main_mali_a1
         Form_Morore_Daste_Cheka.ShowDialog()
     End Sub
 
-    Private Sub ثبتبودجهمصوبToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ثبتبودجهمصوبToolStripMenuItem.Click
+    Private Sub ثبتبودجهمصوبToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ثبتبودجهمصوبToolStripMenuItem.Click, BubbleButton6.Click
         If set_data.TestShow("ثبت بودجه", "ثبت بودجه مصوب") = False Then
             Return
         End If
@@ -38,7 +38,7 @@ Partial Public Class Form_Main_mali_a1
         Form_Sabte_Budge.ShowDialog()
     End Sub
 
-    Private Sub ثبتمتممبودجهToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ثبتمتممبودجهToolStripMenuItem.Click
+    Private Sub ثبتمتممبودجهToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ثبتمتممبودجهToolStripMenuItem.Click, BubbleButton5.Click
         If set_data.TestShow("ثبت بودجه", "بودجه") = False Then
             Return
         End If

@@ -347,4 +347,57 @@ Partial Public Class Form_Main_mali_a1
         A.Dispose()
     End Sub
 
+    ' "مدیریت سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
+    Private Sub ایجادسالمالیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ایجادسالمالیToolStripMenuItem.Click
+        If set_data.TestShow("اطلاعات پایه", "مدیریت سال مالی") = False Then Exit Sub
+        set_data.LodeSalmali()
+    End Sub
+
+    ' "تعریف سرفصل حساب ها": the chart of accounts checks the user's view right itself as it loads.
+    Private Sub تعریفسرفصلهایحسابداریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفسرفصلهایحسابداریToolStripMenuItem.Click
+        If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Form_tarif_hasab.ShowDialog()
+    End Sub
+
+    Private Sub تعریفدستهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفدستهچکToolStripMenuItem.Click
+        If set_data.TestShow("اطلاعات پایه", "تعریف دسته چک") = False Then Exit Sub
+        If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Form_Tarife_Daste_Chek.ShowDialog()
+    End Sub
+
+    ' "مصوب درآمدها": as the approved current and development costs, once the proposed budget is saved.
+    Private Sub DaramadMosavab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DaramadMosavab.Click
+        If Not TestShow("بودجه نویسی", "مصوب درآمدها") Then Exit Sub
+        If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim cmd As New System.Data.SqlClient.SqlCommand("select date_pishnahadi from budje_date where sabt_pishnahadi='1' and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.Parameters.AddWithValue("@salmali", set_data.id_salmali)
+        Dim dt As New DataTable
+        Try
+            Using da As New System.Data.SqlClient.SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        Catch ex As Exception
+        End Try
+        If dt.Rows.Count < 1 Then
+            Pmsgbox.ShowMessage(1, "بودجه پیشنهادی ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Else
+            My.Forms.Form_Budget_Mosavab_Daramad1.ShowDialog()
+            My.Forms.Form_Budget_Mosavab_Daramad1.Dispose()
+        End If
+    End Sub
+
 End Class
