@@ -38,7 +38,7 @@ Partial Public Class Form_ٍErsal
             End Try
             Dim sqlConn As SqlClient.SqlConnection
             sqlConn = New SqlClient.SqlConnection
-            sqlConn.ConnectionString = "server=203.0.113.10 ; database=CalriRoRADKol ;user id =FensaroAll ; password=YOUR_PASSWORD "
+            sqlConn.ConnectionString = "server=" & Form_Main_mali_a1.CentralServer & " ; database=CalriRoRADKol ;user id =FensaroAll ; password=YOUR_PASSWORD "
 
             Try
                 sqlConn.Open()

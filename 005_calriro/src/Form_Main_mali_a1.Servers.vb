@@ -13,7 +13,7 @@ Partial Public Class Form_Main_mali_a1
         End Get
     End Property
 
-    ''' <summary>appSetting calriro.CentralServer: the SQL server of the central database (CalriRoCentral).</summary>
+    ''' <summary>appSetting calriro.CentralServer: the SQL server of the central databases (CalriRoCentral, CalriRoRAD, CalriRoRADKol).</summary>
     Friend Shared ReadOnly Property CentralServer As String
         Get
             Return If(System.Configuration.ConfigurationManager.AppSettings("calriro.CentralServer"), "127.0.0.1")

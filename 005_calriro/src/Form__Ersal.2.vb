@@ -36,14 +36,14 @@ Partial Public Class Form_ٍErsal
 
             Dim objConnection As New SqlClient.SqlConnection
             If set_data.code_a = "03" Then
-                objConnection.ConnectionString = "server=203.0.113.10 ; database=CalriRoRAD ;user id =sa ; password=<password> "
+                objConnection.ConnectionString = "server=" & Form_Main_mali_a1.CentralServer & " ; database=CalriRoRAD ;user id =sa ; password=<password> "
             End If
             If set_data.code_a = "19" Then
-                objConnection.ConnectionString = "server=203.0.113.11,2223 ; database=CalriRoRAD ;user id =sa ; password=<password> "
+                objConnection.ConnectionString = "server=" & Form_Main_mali_a1.CentralServer & " ; database=CalriRoRAD ;user id =sa ; password=<password> "
             End If
 
             If set_data.code_a = "29" Or set_data.code_a = "26" Or set_data.code_a = "08" Or set_data.code_a = "20" Then
-                objConnection.ConnectionString = "server=203.0.113.12 ; database=CalriRoRAD ;user id =fensaro ; password= "
+                objConnection.ConnectionString = "server=" & Form_Main_mali_a1.CentralServer & " ; database=CalriRoRAD ;user id =fensaro ; password= "
             End If
 
 
