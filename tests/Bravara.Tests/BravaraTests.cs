@@ -153,7 +153,7 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
     }
 
     // The handler names Classfrm, whose fields are calriro's and Miritor's windows too.
-    [Fact(Skip = "needs calriro.exe and Miritor.exe fully built in bin/")]
+    [Fact]
     public void StoredLevyRunIsLoadedWhenChosenAndOfferedForCalculation()
     {
         SignIn("01/02/03/04/08");
@@ -232,7 +232,7 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
 
     // Classfrm's first touch makes every window of the program, among them calriro's and Miritor's;
     // until those parts build fully (pass 2) their assemblies are not in bin/.
-    [Fact(Skip = "needs calriro.exe, Miritor.exe and Fensaro.exe fully built in bin/")]
+    [Fact]
     public void MainWindowOpensForTheChosenVillageAndYear()
     {
         SignIn("01/02/03/04/05");

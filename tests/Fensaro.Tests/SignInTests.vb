@@ -14,16 +14,15 @@ Public Class SignInTests
         Return f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f)
     End Function
 
-    ' Waits on two pieces outside 001: DevComponents' Bar is cast to ISupportInitialize by
-    ' Frm_main's designer (stubs/DevComponents/Docking.cs), and Frm_main's Load needs calriro built.
-    <Fact(Skip:="the main window needs calriro.exe, which is not fully built yet")>
+    ' My.Forms names the main window Fensaro_Frm_main: fensaro_secretariat holds a Frm_main too.
+    <Fact>
     Public Sub SeededUserSignsInAndTheMainWindowOpens()
         SignedIn.Connect()
         Dim vorod As Form = DefaultForm("Frm_vorod")
         CType(Member(vorod, "t1"), Control).Text = "1"
         CType(Member(vorod, "t3"), Control).Text = "1"
         vorod.GetType().GetMethod("ButtonX3_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(vorod, {Nothing, EventArgs.Empty})
-        Dim main As Form = DefaultForm("Frm_main")
+        Dim main As Form = DefaultForm("Fensaro_Frm_main")
         Try
             Assert.True(main.Visible)
             Assert.Equal("1", modPublic.user_name)
