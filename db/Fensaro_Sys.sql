@@ -98,7 +98,13 @@ CREATE TABLE [dbo].[shercat] (
     [TDP] varbinary(max) NULL,
     [TDG] varbinary(max) NULL,
     [NameFont] nvarchar(100) NULL,
-    [SizeFont] int NULL
+    [SizeFont] int NULL,
+    -- The tax-system identity the company form saves. SetDatabase adds these only to a company
+    -- database below version 1403008; a new install (Soft_Version empty) never runs that step.
+    [NameLatin] nvarchar(max) NOT NULL DEFAULT(''),
+    [ShenaseMaliyati] nvarchar(max) NOT NULL DEFAULT(''),
+    [KilidKhososi] nvarchar(max) NOT NULL DEFAULT(''),
+    [KilidOmomi] nvarchar(max) NOT NULL DEFAULT('')
 )
 GO
 

@@ -57,8 +57,9 @@ Public Class Frm_Restore
                 command.ExecuteNonQuery()
             Else
                 ' The main database is restored only when the path names neither the warehouse nor
-                ' the services database.
-                If InStr(Trim(t1.Text), "mivirel", CompareMethod.Text) = 0 And InStr(Trim(t1.Text), Trim(dt.Rows(0)(1).ToString), CompareMethod.Text) = 0 Then
+                ' the services database (a company without a services database has an empty DataKh,
+                ' which InStr finds in every path).
+                If InStr(Trim(t1.Text), "mivirel", CompareMethod.Text) = 0 And (Trim(dt.Rows(0)(1).ToString) = "" OrElse InStr(Trim(t1.Text), Trim(dt.Rows(0)(1).ToString), CompareMethod.Text) = 0) Then
 
                     Dim ComKhadamat As New SqlClient.SqlCommand
                     ComKhadamat.Connection = set_data.con
@@ -85,7 +86,7 @@ Public Class Frm_Restore
                     comanbar.Parameters.AddWithValue("@Path1", t1.Text.Trim)
                     comanbar.ExecuteNonQuery()
                 End If
-                If set_narmafzar.SystemKh = True And Trim(t2.Text) = "" And InStr(Trim(t1.Text), Trim(dt.Rows(0)(1).ToString), CompareMethod.Text) > 0 Then
+                If set_narmafzar.SystemKh = True And Trim(t2.Text) = "" And Trim(dt.Rows(0)(1).ToString) <> "" And InStr(Trim(t1.Text), Trim(dt.Rows(0)(1).ToString), CompareMethod.Text) > 0 Then
 
                     Dim comKhaata As New SqlClient.SqlCommand
                     comKhaata.Connection = set_data.con

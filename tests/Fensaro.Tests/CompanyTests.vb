@@ -23,7 +23,7 @@ Public Class CompanyTests
     Public Sub NewCompanyGetsItsOwnDatabaseFromTheTemplate()
         SignedIn.Connect()
         Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
-        vorod.sting1 = "127.0.0.1"
+        vorod.sting1 = SignedIn.Server
         vorod.buffer = IO.Path.GetFullPath(IO.Path.Combine(New Uri(GetType(Frm_vorod).Assembly.CodeBase).LocalPath, "..", "..", "..", "..", "..", "bin"))
         Dim db As String = "TestCo" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim f As New Frm_EP_Company1
@@ -37,7 +37,7 @@ Public Class CompanyTests
             answer.Stop()
             Dim row As DataTable = objDbfunctions.FunQry_Sys("select name from shercat where database_name='" & db & "'")
             Assert.True(row.Rows.Count = 1, String.Join(" / ", Seen))
-            Using c As New SqlConnection("server=127.0.0.1; database=" & db & "; user id=fensaro; password=")
+            Using c As New SqlConnection("server=" & SignedIn.Server & "; database=" & db & "; user id=fensaro; password=")
                 c.Open()
                 Assert.Equal(db, New SqlCommand("select db_name()", c).ExecuteScalar())
                 Call New SqlCommand("select count(*) from sal_mali", c).ExecuteScalar()
