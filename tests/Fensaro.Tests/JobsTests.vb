@@ -125,10 +125,10 @@ Public Class JobsTests
         Dim f As New Frm_EP_Company1
         Try
             f.Show()
+            Application.DoEvents()
             SetText(f, "t0", "9203")
             SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "edite"))
             SetText(f, "t1", "نام تازه")
-            SetText(f, "t2", "Co9203")
             Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
             Assert.True("نام تازه" = SysValue("select name from shercat where id=@p0", 9203).ToString.Trim, String.Join(" / ", shown))
         Finally
@@ -144,6 +144,7 @@ Public Class JobsTests
         Dim f As New Frm_jadavele_paye_sazman
         Try
             f.Show()
+            Application.DoEvents()
             Dim tabs As DevComponents.DotNetBar.TabControl = CType(SignedIn.Field(f, "TabControl1"), DevComponents.DotNetBar.TabControl)
             tabs.SelectedTab = tabs.Tabs.Cast(Of DevComponents.DotNetBar.TabItem).First(Function(t) t.Name = "TabItem5")
             SetText(f, "te1", "77")

@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Fensaro
 
 Public Class RulesTests
@@ -18,5 +19,150 @@ Public Class RulesTests
         Assert.NotEqual(stored, Encrypt.EncryptText("2", "alid"))
         Assert.Equal("1", Encrypt.DecryptText(stored, "alid"))
         Assert.Equal("", Encrypt.DecryptText("not a cipher text", "alid"))
+    End Sub
+End Class
+
+''' <summary>The checks the jobs make before they write: each refuses and leaves the data as it was.</summary>
+Public Class RefusalTests
+    Private Shared Sub SetText(f As Object, name As String, text As String)
+        CType(SignedIn.Field(f, name), Control).Text = text
+    End Sub
+
+    <Fact>
+    Public Sub SignInWithAWrongPasswordIsRefused()
+        SignedIn.Connect()
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        modPublic.user_name = ""
+        SetText(vorod, "t1", "1")
+        SetText(vorod, "t3", "2")
+        Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(vorod, "ButtonX3_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("", modPublic.user_name)
+        Assert.Contains("کد کاربری یا رمز عبور صحیح نمی باشد", shown)
+    End Sub
+
+    <Fact>
+    Public Sub UserWithIncomingLettersIsNotDeleted()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 902)
+        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 902, "دبیر", Encrypt.EncryptText("1", "alid"))
+        SignedIn.Sql(set_data.con, "insert into d_namevarde (code_karbar, mozo) values (@p0, @p1)", 902, "نامه")
+        Dim f As New Frm_K_User
+        Try
+            SetText(f, "TextBox1", "902")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "delete"))
+            Assert.Contains("برای کاربر فوق نامه وارده ثبت شده است", shown)
+            Assert.Equal(1, SignedIn.Sql(set_data.con_Sys, "select code from User_Sys where code=@p0", 902).Rows.Count)
+        Finally
+            SignedIn.Sql(set_data.con, "delete from d_namevarde where code_karbar=@p0", 902)
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 902)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PasswordIsNotChangedWithoutTheRightOldOne()
+        SignedIn.Connect()
+        Dim stored As String = Encrypt.EncryptText("old", "ENCRYPTION_KEY")
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 903)
+        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 903, "کاربر", stored)
+        Dim f As New Frm_takheir_ramze_karbar
+        Try
+            SetText(f, "TextBox1", "903")
+            SetText(f, "TextBox2", "کاربر")
+            SetText(f, "TextBox3", "wrong")
+            SetText(f, "TextBox4", "new")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt_a"))
+            Assert.Contains("!لطفا اطلاعات را صحیح وارد نمایید", shown)
+            Assert.Equal(stored, JobsTests.SysValue("select ramze from User_Sys where code=@p0", 903).ToString)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 903)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SystemDateThatIsNoDateIsRefused()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9301, "تاریخ", "Co9301")
+        Dim f As New Frm_Sabt_date_system With {.id_shercat = 9301}
+        Try
+            SetText(f, "t1", "14031340")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Contains("لطفا تاریخ را صحیح وارد نمائید", shown)
+            Assert.True(IsDBNull(JobsTests.SysValue("select date_system from shercat where id=@p0", 9301)))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9301)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsNeedAChosenCompany()
+        SignedIn.Connect()
+        modPublic.id_shercat = 0
+        Dim f As New Frm_tanzimat
+        Try
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Equal({"لطفا شرکت مورد نظر را انتخاب نمایید"}, shown.ToArray)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompanyOpenedByAnotherUserIsNotEdited()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9302, "قفل شده", "Co9302")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set flag=1 where id=@p0", 9302)
+        Dim f As New Frm_EP_Company1
+        Try
+            f.Show()
+            Application.DoEvents()
+            SetText(f, "t0", "9302")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "edite"))
+            Assert.Contains("اطلاعات فوق توسط کاربر دیگری باز شده است", shown)
+            Assert.False(CType(SignedIn.Field(f, "SaveToolStripButton"), ToolStripButton).Enabled)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9302)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewCompanyNeedsALatinDatabaseName()
+        SignedIn.Connect()
+        Dim f As New Frm_EP_Company1
+        Try
+            f.Show()
+            Application.DoEvents()
+            SetText(f, "t1", "شرکت")
+            SetText(f, "t2", "پایگاه")
+            Dim before As Integer = SignedIn.Sql(set_data.con_Sys, "select id from shercat").Rows.Count
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Contains("لطفا نام پایگاه داده را با حروف لاتین وارد نمایید", shown)
+            Assert.Equal(before, SignedIn.Sql(set_data.con_Sys, "select id from shercat").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SecretariatPersonNeedsAName()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con, "delete from d_shakhs_boronsazmani where code_sh=@p0", "0000000078")
+        Dim f As New Frm_jadavele_paye_sazman
+        Try
+            f.Show()
+            Application.DoEvents()
+            Dim tabs As DevComponents.DotNetBar.TabControl = CType(SignedIn.Field(f, "TabControl1"), DevComponents.DotNetBar.TabControl)
+            tabs.SelectedTab = tabs.Tabs.Cast(Of DevComponents.DotNetBar.TabItem).First(Function(t) t.Name = "TabItem5")
+            SetText(f, "te1", "78")
+            SetText(f, "te3", "")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt_k"))
+            Assert.Equal({"لطفا نام را وارد نمائید"}, shown.ToArray)
+            Assert.Equal(0, SignedIn.Sql(set_data.con, "select code_sh from d_shakhs_boronsazmani where code_sh=@p0", "0000000078").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
     End Sub
 End Class

@@ -29,6 +29,9 @@ Module SignedIn
             set_data.con.ConnectionString = "server=" & Server & "; database=FensaroCompany; " & login
             set_data.con.Open()
         End If
+        If set_data.con.Database <> "FensaroCompany" Then set_data.con.ChangeDatabase("FensaroCompany")
+        ' The start (Frm_vorod.Lode) reads the server from setting.ini.
+        CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod).sting1 = Server
         ' The start's upgrade (Frm_vorod.Lode) adds this column to the system database.
         Try
             objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[shercat] ADD [pishfarz] [bit]  NOT NULL CONSTRAINT [DF_shercat_pishfarz] DEFAULT ((0))", ClsFunction.DataType.DataTable)
