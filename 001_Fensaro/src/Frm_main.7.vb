@@ -284,8 +284,9 @@ Partial Public Class Frm_main
 
         ' Single quotes in the chosen path are doubled so the path stays inside the T-SQL string
         ' literal. SQL Server accepts WITH DIFFERENTIAL only after a full backup of the same
-        ' database exists.
-        objDbfunctions.FunQry(" Backup Database " & Trim(dt_sh.Rows(0)(0).ToString) & s & " to Disk='" & Replace(SaveFileDialog1.FileName, "'", "''") & "'  WITH  DIFFERENTIAL ", ClsFunction.DataType.DataTable)
+        ' database exists. The server label s belongs in the file name BakD proposes, not in the
+        ' database name.
+        objDbfunctions.FunQry(" Backup Database " & Trim(dt_sh.Rows(0)(0).ToString) & " to Disk='" & Replace(SaveFileDialog1.FileName, "'", "''") & "'  WITH  DIFFERENTIAL ", ClsFunction.DataType.DataTable)
 
 
     End Sub

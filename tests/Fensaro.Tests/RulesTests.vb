@@ -166,3 +166,47 @@ Public Class RefusalTests
         End Try
     End Sub
 End Class
+
+''' <summary>The other ways the backup job takes: partial (differential) and at closing.</summary>
+Public Class BackupBranchTests
+    <Fact>
+    Public Sub PartialBackupWritesTheChosenFile()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9401, "جزئی", "FensaroCompany")
+        modPublic.id_shercat = 9401
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "DIFF_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
+        Dim main As New Frm_main
+        Try
+            CType(SignedIn.Field(main, "SaveFileDialog1"), SaveFileDialog).FileName = file
+            main.BakupD()
+            Assert.True(IO.File.Exists(file))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9401)
+            modPublic.id_shercat = 0
+            main.Dispose()
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingBacksUpToTheSettingsFolder()
+        SignedIn.Connect()
+        Dim dir As String = "/tmp/fbk_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        IO.Directory.CreateDirectory(dir)
+        JobsTests.SeedCompany(9402, "بستن", "FensaroCompany")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=1 where id=@p1", dir, 9402)
+        modPublic.id_shercat = 9402
+        Dim main As New Frm_main
+        Try
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() main.BakClose())
+            Dim made() As String = IO.Directory.GetFiles(dir)
+            Assert.True(made.Length = 1, String.Join(" / ", shown))
+            Assert.StartsWith("FullBakup_FensaroCompany_", IO.Path.GetFileName(made(0)))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9402)
+            modPublic.id_shercat = 0
+            main.Dispose()
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+End Class

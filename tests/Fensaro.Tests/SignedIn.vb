@@ -30,6 +30,8 @@ Module SignedIn
             set_data.con.Open()
         End If
         If set_data.con.Database <> "FensaroCompany" Then set_data.con.ChangeDatabase("FensaroCompany")
+        ' The start takes the server's date (Frm_vorod Load: select CURRENT_TIMESTAMP).
+        If modPublic.dRemoteDate = Nothing Then modPublic.dRemoteDate = Convert.ToDateTime(New SqlCommand("select CURRENT_TIMESTAMP", set_data.con_Sys).ExecuteScalar())
         ' The start (Frm_vorod.Lode) reads the server from setting.ini.
         CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod).sting1 = Server
         ' The start's upgrade (Frm_vorod.Lode) adds this column to the system database.
