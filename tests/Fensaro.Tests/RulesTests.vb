@@ -41,6 +41,22 @@ Public Class RefusalTests
     End Sub
 
     <Fact>
+    Public Sub AWrongActivationCodeIsRefused()
+        SignedIn.Connect()
+        set_data.code_karbar = 0
+        Dim f As New Frm_test_karbar
+        Try
+            SetText(f, "TextBox1", "12345")
+            SetText(f, "TextBox2", "not the code")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "Button1_Click", Nothing, EventArgs.Empty))
+            Assert.Equal({"کد فعالسازی نامعتبر می باشد"}, shown.ToArray)
+            Assert.Equal(0, set_data.code_karbar)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UserWithIncomingLettersIsNotDeleted()
         SignedIn.Connect()
         SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 902)
@@ -207,6 +223,32 @@ Public Class BackupBranchTests
             modPublic.id_shercat = 0
             main.Dispose()
             IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+End Class
+
+''' <summary>The user job also stores the rights its rights forms hold.</summary>
+Public Class UserRightsTests
+    <Fact>
+    Public Sub SavingAUserStoresItsVillageMenuRights()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
+        SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
+        Dim f As New Frm_K_User
+        Try
+            CType(SignedIn.Field(f, "TextBox1"), Control).Text = "904"
+            CType(SignedIn.Field(f, "TextBox2"), Control).Text = "کاربر دهیاری"
+            CType(SignedIn.Field(f, "TextBox3"), Control).Text = "1"
+            Dim rights As Frm_tarif_karbarDehyari1 = CType(SignInTests.DefaultForm("Frm_tarif_karbarDehyari1"), Frm_tarif_karbarDehyari1)
+            rights.list.Add(New Frm_tarif_karbarDehyari1.tablecols With {.IdKarbar = "904", .Sys = "mali", .Menu = "asnad", .ZirMenu = "sabt", .Noe = "1"})
+            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select Sys, Menu, ZirMenu from VorodAll where IdKarbar=@p0", 904)
+            Assert.Equal(1, row.Rows.Count)
+            Assert.Equal("asnad", row.Rows(0)("Menu").ToString)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
+            f.Dispose()
         End Try
     End Sub
 End Class
