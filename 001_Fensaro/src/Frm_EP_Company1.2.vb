@@ -39,14 +39,14 @@ Partial Public Class Frm_EP_Company1
                     Dim command As SqlCommand
                     Dim coms As String = ""
                     If set_data.name_shercat = "شهرداری lanronor" Then
-                        If set_data.con.DataSource.Substring(0, set_data.con.DataSource.IndexOf("\")) = My.Computer.Name = False Then
-                            coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral("\\" & set_data.con.DataSource.Substring(0, set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
+                        If ServerHost() = My.Computer.Name = False Then
+                            coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral("\\" & ServerHost() & "\backup_dataMali\Sys\ DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
                         Else
                             coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral(Frm_vorod.buffer & "\backup_dataMali\Sys\DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
                         End If
                     Else
-                        If set_data.con.DataSource.Substring(0, set_data.con.DataSource.IndexOf("\")) = My.Computer.Name = False Then
-                            coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral("\\" & set_data.con.DataSource.Substring(0, set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\ DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
+                        If ServerHost() = My.Computer.Name = False Then
+                            coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral("\\" & ServerHost() & "\backup_data\Sys\ DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
                         Else
                             coms = "Backup Database " & QuoteDbName(t2.Text.Trim) & " to Disk='" & SqlLiteral(Frm_vorod.buffer & "\backup_data\Sys\ DeleteShercat" & t2.Text & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_main.info.Hour & "`" & Frm_main.m & "`" & Frm_main.s & ".bak") & "'"
                         End If

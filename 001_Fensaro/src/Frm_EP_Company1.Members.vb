@@ -63,4 +63,15 @@ Partial Public Class Frm_EP_Company1
         set_sabt()
         t1.Focus()
     End Sub
+
+    ''' <summary>
+    ''' The machine of the SQL server, from the company connection's data source ("host\instance",
+    ''' "host,port" or a bare host); this computer's name when the source names this machine
+    ''' (127.0.0.1, localhost, "."), as the delete's backup path compares it with My.Computer.Name.
+    ''' </summary>
+    Private Function ServerHost() As String
+        Dim host As String = set_data.con.DataSource.Split("\"c, ","c)(0).Trim
+        If host = "." OrElse host = "127.0.0.1" OrElse host.ToLower = "localhost" OrElse host.ToLower = "(local)" Then Return My.Computer.Name
+        Return host
+    End Function
 End Class

@@ -255,4 +255,35 @@ Public Class JobsTests
             SignedIn.Connect()
         End Try
     End Sub
+    <Fact>
+    Public Sub DeletedCompanyIsBackedUpAndItsDatabaseDropped()
+        SignedIn.Connect()
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        Dim buffer As String = vorod.buffer
+        vorod.buffer = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_buf_" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        IO.Directory.CreateDirectory(IO.Path.Combine(vorod.buffer, "backup_data", "Sys"))
+        CType(SignedIn.Field(vorod, "t1"), Control).Text = "1"
+        Dim db As String = "DelCo" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Call New SqlCommand("CREATE DATABASE [" & db & "]", set_data.con_Sys).ExecuteNonQuery()
+        SeedCompany(9210, "حذف", db)
+        Dim f As New Frm_EP_Company1
+        Try
+            f.Show()
+            Application.DoEvents()
+            SetText(f, "t0", "9210")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub()
+                                                                                    SignedIn.Invoke(f, "edite")
+                                                                                    SignedIn.Invoke(f, "delete")
+                                                                                End Sub)
+            Assert.True(SysValue("select name from shercat where id=@p0", 9210) Is Nothing, String.Join(" / ", shown))
+            Assert.True(SysValue("select name from sys.databases where name=@p0", db) Is Nothing)
+            Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(vorod.buffer, "backup_data", "Sys")))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9210)
+            f.Dispose()
+            IO.Directory.Delete(vorod.buffer, True)
+            vorod.buffer = buffer
+            SignedIn.Connect()
+        End Try
+    End Sub
 End Class
