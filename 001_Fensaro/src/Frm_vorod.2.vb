@@ -44,7 +44,7 @@ Partial Public Class Frm_vorod
             code_sh = dt_sherkat.Rows(0)(1).ToString
             code_dy = dt_sherkat.Rows(0)(2).ToString
             Dim cn As New SqlConnection
-            cn.ConnectionString = "server=203.0.113.25 ; database=CalriRoRADSh ;user id =<user> ; password=<password> "
+            cn.ConnectionString = "server=" & CentralServer & " ; database=CalriRoRADSh ;user id =<user> ; password=<password> "
 
             ' An open failure is caught here and detected by the State check that follows. That
             ' check ends the method without uploading, without setting ErsalSanad and without the

@@ -38,7 +38,7 @@ Partial Public Class Frm_vorod
             code_dy = dt_select_sal.Rows(0)(2).ToString.Replace("'", "''")
 
             Dim c_Secretariat As New SqlConnection
-            c_Secretariat.ConnectionString = "server=203.0.113.25 ; database=CalriRoRADSh ;user id =YOUR_USER ; password=YOUR_PASSWORD "
+            c_Secretariat.ConnectionString = "server=" & CentralServer & " ; database=CalriRoRADSh ;user id =YOUR_USER ; password=YOUR_PASSWORD "
             Try
                 c_Secretariat.Open()
             Catch ex As Exception

@@ -79,4 +79,15 @@ Partial Public Class Frm_vorod
     ''' </summary>
     Private Sub SetDatabaseB()
     End Sub
+
+    ''' <summary>
+    ''' The central reports server (database CalriRoRADSh) the uploads send to: the appSetting
+    ''' "Fensaro.CentralServer", else the start's own server (setting.ini line 1, this machine).
+    ''' </summary>
+    Friend ReadOnly Property CentralServer As String
+        Get
+            Dim s As String = System.Configuration.ConfigurationManager.AppSettings("Fensaro.CentralServer")
+            Return If(String.IsNullOrEmpty(s), sting1, s)
+        End Get
+    End Property
 End Class

@@ -286,4 +286,31 @@ Public Class JobsTests
             SignedIn.Connect()
         End Try
     End Sub
+    <Fact>
+    Public Sub AccountsAreSentToTheCentralReportsDatabase()
+        SignedIn.Connect()
+        SeedCompany(9211, "ارسال", "FensaroCompany")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", 9211)
+        Dim co As SqlConnection = set_data.con
+        SignedIn.Sql(co, "insert into sal_mali (code, name, payan, code_a, code_sh, code_b, code_da, code_dy) values (@p0, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403", "1403/12/29")
+        SignedIn.Sql(co, "insert into goroh_hasab (salmali, code_g, name_g, code_h, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, '1', '0', '0', '0', '0', '0')", 9211, "دارایی")
+        SignedIn.Sql(co, "insert into sanad1 (salmali, code_s, date_s, sharh, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403/01/05", "سند ارسالی")
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        Using cen As New SqlConnection("server=" & SignedIn.Server & "; database=CalriRoRADSh; user id=fensaro; password=")
+            cen.Open()
+            Try
+                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() vorod.ErsalKol2FensaroSh())
+                Assert.True(SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0", "91").Rows.Count = 1, String.Join(" / ", shown))
+                Assert.Equal("دارایی", SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0 and CodeSh=@p1 and CodeDy=@p2", "91", "92", "93").Rows(0)(0).ToString)
+                Assert.Equal("سند ارسالی", SignedIn.Sql(cen, "select sharh from sanad1 where code_a=@p0 and code_dy=@p1", "91", "93").Rows(0)(0).ToString)
+            Finally
+                SignedIn.Sql(cen, "delete from Coding where CodeA=@p0", "91")
+                SignedIn.Sql(cen, "delete from sanad1 where code_a=@p0", "91")
+                SignedIn.Sql(co, "delete from sanad1 where salmali=@p0", 9211)
+                SignedIn.Sql(co, "delete from goroh_hasab where salmali=@p0", 9211)
+                SignedIn.Sql(co, "delete from sal_mali where code=@p0", 9211)
+                SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9211)
+            End Try
+        End Using
+    End Sub
 End Class

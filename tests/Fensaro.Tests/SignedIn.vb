@@ -30,6 +30,11 @@ Module SignedIn
             set_data.con.Open()
         End If
         If set_data.con.Database <> "FensaroCompany" Then set_data.con.ChangeDatabase("FensaroCompany")
+        ' Choosing the company (Frm_EP_Company1.entakhab) points the upload connection at it too.
+        If set_data.conErsal.State <> ConnectionState.Open Then
+            set_data.conErsal.ConnectionString = set_data.con.ConnectionString
+            set_data.conErsal.Open()
+        End If
         ' The start takes the server's date (Frm_vorod Load: select CURRENT_TIMESTAMP).
         If modPublic.dRemoteDate = Nothing Then modPublic.dRemoteDate = Convert.ToDateTime(New SqlCommand("select CURRENT_TIMESTAMP", set_data.con_Sys).ExecuteScalar())
         ' The start (Frm_vorod.Lode) reads the server from setting.ini.
