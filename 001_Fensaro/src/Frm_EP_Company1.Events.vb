@@ -32,37 +32,85 @@ Partial Public Class Frm_EP_Company1
     Private Sub Entry_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles t1.KeyDown, t2.KeyDown, t3.KeyDown, t4.KeyDown, t5.KeyDown, t6.KeyDown, t7.KeyDown, t8.KeyDown, c1.KeyDown, c2.KeyDown
         If e.KeyCode = Keys.Enter Then SelectNextControl(CType(sender, Control), True, True, True, True)
     End Sub
-    ''' <summary>
-    ''' Picking a company (its id in t0, from the grid) shows it: its row of shercat in the boxes
-    ''' sabt saves from, its address in Frm_EP_Address, and the toolbar state set_sabt gives it.
-    ''' </summary>
+End Class
+
+' The company shown (t0, set by a click in the list), the person type, the two search boxes and the
+' database-name keys, which had no handler either (shared/unhandled-events.md).
+Partial Public Class Frm_EP_Company1
+
+    ''' <summary>The company whose id the list put in t0: its fields, logo and address, then what may be changed (set_sabt).</summary>
     Private Sub t0_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles t0.TextChanged
-        If edit_mode OrElse Val(t0.Text) = 0 Then Exit Sub
-        Dim dt As DataTable = objDbfunctions.FunQry_Sys("select * from shercat where id='" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+        If Val(t0.Text) < 1 Then Exit Sub
+        Dim cmd As New SqlClient.SqlCommand("select * from shercat where id=@id", set_data.con_Sys)
+        cmd.Parameters.AddWithValue("@id", Val(t0.Text))
+        Dim dt As New DataTable
+        Using adapter As New SqlClient.SqlDataAdapter(cmd)
+            adapter.Fill(dt)
+        End Using
         If dt.Rows.Count < 1 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
-        t1.Text = r("name").ToString.Trim : t2.Text = r("database_name").ToString.Trim
-        t3.Text = r("sh_sabt").ToString.Trim : t4.Text = r("sh_mali").ToString.Trim
-        t5.Text = r("sh_egtasadi").ToString.Trim : t6.Text = r("sharh_faliat").ToString.Trim
-        c1.Text = r("noe_shakhs").ToString.Trim : c2.Text = r("noe_farei").ToString.Trim
-        code_a = r("code_a").ToString.Trim : code_sh = r("code_sh").ToString.Trim : code_dy = r("code_dy").ToString.Trim
-        CheckBox1.Checked = dt.Columns.Contains("pishfarz") AndAlso r("pishfarz").ToString = "True"
-        For Each box As Control In New Control() {NameLatin, ShenaseMaliyati, KilidKhososi, KilidOmomi}
-            box.Text = If(dt.Columns.Contains(box.Name), r(box.Name).ToString.Trim, "")
-        Next
+        Dim text As Func(Of String, String) = Function(col) If(dt.Columns.Contains(col), Trim(r(col).ToString), "")
+        t1.Text = text("name")
+        c1.Text = text("noe_shakhs")
+        c2.Text = text("noe_farei")
+        t3.Text = text("sh_sabt")
+        t4.Text = text("sh_mali")
+        t5.Text = text("sh_egtasadi")
+        t6.Text = text("sharh_faliat")
+        t2.Text = text("database_name")
+        NameLatin.Text = text("NameLatin")
+        ShenaseMaliyati.Text = text("ShenaseMaliyati")
+        KilidKhososi.Text = text("KilidKhososi")
+        KilidOmomi.Text = text("KilidOmomi")
+        CheckBox1.Checked = (text("pishfarz") = "1" Or text("pishfarz") = "True")
         PictureBox1.Image = Nothing
-        If Not IsDBNull(r("arm")) AndAlso CType(r("arm"), Byte()).Length > 0 Then
+        If dt.Columns.Contains("arm") AndAlso TypeOf r("arm") Is Byte() AndAlso DirectCast(r("arm"), Byte()).Length > 0 Then
             Try
-                PictureBox1.Image = Image.FromStream(New IO.MemoryStream(CType(r("arm"), Byte())))
+                PictureBox1.Image = Image.FromStream(New IO.MemoryStream(DirectCast(r("arm"), Byte())))
             Catch ex As Exception
             End Try
         End If
-        Dim ad As DataTable = objDbfunctions.FunQry_Sys("select * from Address_shercat where id_shercat='" & Val(t0.Text) & "' ", ClsFunction.DataType.DataTable)
+        Dim adr As New SqlClient.SqlCommand("select ostan, shahr, code_posti, tel, email, fax, veb_site, address from Address_shercat where id_shercat=@id", set_data.con_Sys)
+        adr.Parameters.AddWithValue("@id", Val(t0.Text))
+        Dim da As New DataTable
+        Using adapter As New SqlClient.SqlDataAdapter(adr)
+            adapter.Fill(da)
+        End Using
         Dim boxes() As Control = {Frm_EP_Address.t1, Frm_EP_Address.t2, Frm_EP_Address.t3, Frm_EP_Address.t4, Frm_EP_Address.t5, Frm_EP_Address.t6, Frm_EP_Address.t7, Frm_EP_Address.t8}
-        Dim cols() As String = {"Ostan", "shahr", "code_posti", "tel", "email", "fax", "veb_site", "Address"}
-        For k As Integer = 0 To cols.Length - 1
-            boxes(k).Text = If(ad.Rows.Count > 0, ad.Rows(0)(cols(k)).ToString.Trim, "")
+        For i As Integer = 0 To boxes.Length - 1
+            boxes(i).Text = If(da.Rows.Count > 0, Trim(da.Rows(0)(i).ToString), "")
         Next
         set_sabt()
+    End Sub
+
+    ''' <summary>Only a legal person (حقوقی) has a company kind; a natural person's is "سایر", as sabt leaves it.</summary>
+    Private Sub c1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles c1.SelectedIndexChanged
+        If c1.SelectedIndex = 1 Then
+            c2.Enabled = c1.Enabled
+        Else
+            c2.SelectedIndex = 0
+            c2.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>The list shows the companies whose name (t7) and database name (t8) contain what is typed.</summary>
+    Private Sub Search_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles t7.TextChanged, t8.TextChanged
+        Dim dt As DataTable = TryCast(DataGridView1.DataSource, DataTable)
+        If dt Is Nothing Then Exit Sub
+        Dim parts As New List(Of String)
+        If Trim(t7.Text) <> "" AndAlso dt.Columns.Contains("name") Then parts.Add("name like '%" & LikeText(Trim(t7.Text)) & "%'")
+        If Trim(t8.Text) <> "" AndAlso dt.Columns.Contains("database_name") Then parts.Add("database_name like '%" & LikeText(Trim(t8.Text)) & "%'")
+        dt.DefaultView.RowFilter = String.Join(" and ", parts.ToArray)
+    End Sub
+
+    Private Shared Function LikeText(ByVal s As String) As String
+        Return s.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
+    End Function
+
+    ''' <summary>A database name is Latin letters, digits and underscores (sabt_eror's rule); other keys are refused.</summary>
+    Private Sub DatabaseName_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles t2.KeyPress, t8.KeyPress
+        If Char.IsControl(e.KeyChar) Then Exit Sub
+        Dim c As Char = e.KeyChar
+        If Not ((c >= "A"c And c <= "Z"c) Or (c >= "a"c And c <= "z"c) Or (c >= "0"c And c <= "9"c) Or c = "_"c) Then e.Handled = True
     End Sub
 End Class
