@@ -58,6 +58,8 @@ Partial Public Class Frm_EP_Company1
         t5.Text = text("sh_egtasadi")
         t6.Text = text("sharh_faliat")
         t2.Text = text("database_name")
+        ' The village codes sabt writes back unchanged.
+        code_a = text("code_a") : code_sh = text("code_sh") : code_dy = text("code_dy")
         NameLatin.Text = text("NameLatin")
         ShenaseMaliyati.Text = text("ShenaseMaliyati")
         KilidKhososi.Text = text("KilidKhososi")

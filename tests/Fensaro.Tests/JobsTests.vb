@@ -122,6 +122,7 @@ Public Class JobsTests
     Public Sub CompanyIsRenamed()
         SignedIn.Connect()
         SeedCompany(9203, "نام قدیم", "Co9203")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0 where id=@p1", "03", 9203)
         Dim f As New Frm_EP_Company1
         Try
             f.Show()
@@ -131,6 +132,7 @@ Public Class JobsTests
             SetText(f, "t1", "نام تازه")
             Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
             Assert.True("نام تازه" = SysValue("select name from shercat where id=@p0", 9203).ToString.Trim, String.Join(" / ", shown))
+            Assert.Equal("03", SysValue("select code_a from shercat where id=@p0", 9203).ToString.Trim)
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9203)
             f.Dispose()
