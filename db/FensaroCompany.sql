@@ -4074,7 +4074,9 @@ CREATE TABLE [dbo].[sanad1] (
     [tayid] int NULL DEFAULT ((0)),
     [bad] int NULL DEFAULT ((0)),
     [bas] int NULL DEFAULT ((0)),
-    [ekhtlaf] nvarchar(50) NULL
+    [ekhtlaf] nvarchar(50) NULL,
+    -- The central upload (Frm_vorod.ErsalKol2FensaroSh) reads it before the payroll upload adds it.
+    [ErsalOmraniSaman] int NOT NULL DEFAULT(0)
 )
 GO
 

@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Fensaro
 
 Public Class RulesTests
@@ -18,5 +19,236 @@ Public Class RulesTests
         Assert.NotEqual(stored, Encrypt.EncryptText("2", "alid"))
         Assert.Equal("1", Encrypt.DecryptText(stored, "alid"))
         Assert.Equal("", Encrypt.DecryptText("not a cipher text", "alid"))
+    End Sub
+End Class
+
+''' <summary>The checks the jobs make before they write: each refuses and leaves the data as it was.</summary>
+Public Class RefusalTests
+    Private Shared Sub SetText(f As Object, name As String, text As String)
+        CType(SignedIn.Field(f, name), Control).Text = text
+    End Sub
+
+    <Fact>
+    Public Sub SignInWithAWrongPasswordIsRefused()
+        SignedIn.Connect()
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        modPublic.user_name = ""
+        SetText(vorod, "t1", "1")
+        SetText(vorod, "t3", "2")
+        Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(vorod, "ButtonX3_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("", modPublic.user_name)
+        Assert.Contains("کد کاربری یا رمز عبور صحیح نمی باشد", shown)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongActivationCodeIsRefused()
+        SignedIn.Connect()
+        set_data.code_karbar = 0
+        Dim f As New Frm_test_karbar
+        Try
+            SetText(f, "TextBox1", "12345")
+            SetText(f, "TextBox2", "not the code")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "Button1_Click", Nothing, EventArgs.Empty))
+            Assert.Equal({"کد فعالسازی نامعتبر می باشد"}, shown.ToArray)
+            Assert.Equal(0, set_data.code_karbar)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UserWithIncomingLettersIsNotDeleted()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 902)
+        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 902, "دبیر", Encrypt.EncryptText("1", "alid"))
+        SignedIn.Sql(set_data.con, "insert into d_namevarde (code_karbar, mozo) values (@p0, @p1)", 902, "نامه")
+        Dim f As New Frm_K_User
+        Try
+            SetText(f, "TextBox1", "902")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "delete"))
+            Assert.Contains("برای کاربر فوق نامه وارده ثبت شده است", shown)
+            Assert.Equal(1, SignedIn.Sql(set_data.con_Sys, "select code from User_Sys where code=@p0", 902).Rows.Count)
+        Finally
+            SignedIn.Sql(set_data.con, "delete from d_namevarde where code_karbar=@p0", 902)
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 902)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PasswordIsNotChangedWithoutTheRightOldOne()
+        SignedIn.Connect()
+        Dim stored As String = Encrypt.EncryptText("old", "ENCRYPTION_KEY")
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 903)
+        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 903, "کاربر", stored)
+        Dim f As New Frm_takheir_ramze_karbar
+        Try
+            SetText(f, "TextBox1", "903")
+            SetText(f, "TextBox2", "کاربر")
+            SetText(f, "TextBox3", "wrong")
+            SetText(f, "TextBox4", "new")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt_a"))
+            Assert.Contains("!لطفا اطلاعات را صحیح وارد نمایید", shown)
+            Assert.Equal(stored, JobsTests.SysValue("select ramze from User_Sys where code=@p0", 903).ToString)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 903)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SystemDateThatIsNoDateIsRefused()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9301, "تاریخ", "Co9301")
+        Dim f As New Frm_Sabt_date_system With {.id_shercat = 9301}
+        Try
+            SetText(f, "t1", "14031340")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Contains("لطفا تاریخ را صحیح وارد نمائید", shown)
+            Assert.True(IsDBNull(JobsTests.SysValue("select date_system from shercat where id=@p0", 9301)))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9301)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsNeedAChosenCompany()
+        SignedIn.Connect()
+        modPublic.id_shercat = 0
+        Dim f As New Frm_tanzimat
+        Try
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Equal({"لطفا شرکت مورد نظر را انتخاب نمایید"}, shown.ToArray)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompanyOpenedByAnotherUserIsNotEdited()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9302, "قفل شده", "Co9302")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set flag=1 where id=@p0", 9302)
+        Dim f As New Frm_EP_Company1
+        Try
+            f.Show()
+            Application.DoEvents()
+            SetText(f, "t0", "9302")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "edite"))
+            Assert.Contains("اطلاعات فوق توسط کاربر دیگری باز شده است", shown)
+            Assert.False(CType(SignedIn.Field(f, "SaveToolStripButton"), ToolStripButton).Enabled)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9302)
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewCompanyNeedsALatinDatabaseName()
+        SignedIn.Connect()
+        Dim f As New Frm_EP_Company1
+        Try
+            f.Show()
+            Application.DoEvents()
+            SetText(f, "t1", "شرکت")
+            SetText(f, "t2", "پایگاه")
+            Dim before As Integer = SignedIn.Sql(set_data.con_Sys, "select id from shercat").Rows.Count
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Assert.Contains("لطفا نام پایگاه داده را با حروف لاتین وارد نمایید", shown)
+            Assert.Equal(before, SignedIn.Sql(set_data.con_Sys, "select id from shercat").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SecretariatPersonNeedsAName()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con, "delete from d_shakhs_boronsazmani where code_sh=@p0", "0000000078")
+        Dim f As New Frm_jadavele_paye_sazman
+        Try
+            f.Show()
+            Application.DoEvents()
+            Dim tabs As DevComponents.DotNetBar.TabControl = CType(SignedIn.Field(f, "TabControl1"), DevComponents.DotNetBar.TabControl)
+            tabs.SelectedTab = tabs.Tabs.Cast(Of DevComponents.DotNetBar.TabItem).First(Function(t) t.Name = "TabItem5")
+            SetText(f, "te1", "78")
+            SetText(f, "te3", "")
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt_k"))
+            Assert.Equal({"لطفا نام را وارد نمائید"}, shown.ToArray)
+            Assert.Equal(0, SignedIn.Sql(set_data.con, "select code_sh from d_shakhs_boronsazmani where code_sh=@p0", "0000000078").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+End Class
+
+''' <summary>The other ways the backup job takes: partial (differential) and at closing.</summary>
+Public Class BackupBranchTests
+    <Fact>
+    Public Sub PartialBackupWritesTheChosenFile()
+        SignedIn.Connect()
+        JobsTests.SeedCompany(9401, "جزئی", "FensaroCompany")
+        modPublic.id_shercat = 9401
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "DIFF_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
+        Dim main As New Frm_main
+        Try
+            CType(SignedIn.Field(main, "SaveFileDialog1"), SaveFileDialog).FileName = file
+            main.BakupD()
+            Assert.True(IO.File.Exists(file))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9401)
+            modPublic.id_shercat = 0
+            main.Dispose()
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingBacksUpToTheSettingsFolder()
+        SignedIn.Connect()
+        Dim dir As String = "/tmp/fbk_" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        IO.Directory.CreateDirectory(dir)
+        JobsTests.SeedCompany(9402, "بستن", "FensaroCompany")
+        SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=1 where id=@p1", dir, 9402)
+        modPublic.id_shercat = 9402
+        Dim main As New Frm_main
+        Try
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() main.BakClose())
+            Dim made() As String = IO.Directory.GetFiles(dir)
+            Assert.True(made.Length = 1, String.Join(" / ", shown))
+            Assert.StartsWith("FullBakup_FensaroCompany_", IO.Path.GetFileName(made(0)))
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9402)
+            modPublic.id_shercat = 0
+            main.Dispose()
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+End Class
+
+''' <summary>The user job also stores the rights its rights forms hold.</summary>
+Public Class UserRightsTests
+    <Fact>
+    Public Sub SavingAUserStoresItsVillageMenuRights()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
+        SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
+        Dim f As New Frm_K_User
+        Try
+            CType(SignedIn.Field(f, "TextBox1"), Control).Text = "904"
+            CType(SignedIn.Field(f, "TextBox2"), Control).Text = "کاربر دهیاری"
+            CType(SignedIn.Field(f, "TextBox3"), Control).Text = "1"
+            Dim rights As Frm_tarif_karbarDehyari1 = CType(SignInTests.DefaultForm("Frm_tarif_karbarDehyari1"), Frm_tarif_karbarDehyari1)
+            rights.list.Add(New Frm_tarif_karbarDehyari1.tablecols With {.IdKarbar = "904", .Sys = "mali", .Menu = "asnad", .ZirMenu = "sabt", .Noe = "1"})
+            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
+            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select Sys, Menu, ZirMenu from VorodAll where IdKarbar=@p0", 904)
+            Assert.Equal(1, row.Rows.Count)
+            Assert.Equal("asnad", row.Rows(0)("Menu").ToString)
+        Finally
+            SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
+            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
+            f.Dispose()
+        End Try
     End Sub
 End Class
