@@ -114,3 +114,15 @@ Partial Public Class Frm_EP_Company1
         If Not ((c >= "A"c And c <= "Z"c) Or (c >= "a"c And c <= "z"c) Or (c >= "0"c And c <= "9"c) Or c = "_"c) Then e.Handled = True
     End Sub
 End Class
+
+' The two search boxes search one at a time: entering one clears the other (as the search boxes of
+' Frm_jadavele_paye_sazman do), and the list's filter follows through Search_TextChanged.
+Partial Public Class Frm_EP_Company1
+    Private Sub t7_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles t7.Enter
+        t8.Clear()
+    End Sub
+
+    Private Sub t8_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles t8.Enter
+        t7.Clear()
+    End Sub
+End Class
