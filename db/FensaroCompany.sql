@@ -2687,7 +2687,7 @@ CREATE TABLE [dbo].[p_etlate_persnel] (
     [sh_shanasname] nvarchar(50) NULL,
     [sh_seryal_a] nvarchar(50) NULL,
     [sh_seryal_b] nvarchar(50) NULL,
-    [code_mali] int NULL DEFAULT ((0)),
+    [code_mali] nvarchar(10) NULL,
     [tarikh_tavalod] nvarchar(10) NULL,
     [tarikh_sodor] nvarchar(10) NULL,
     [pic] image NULL,
@@ -2703,7 +2703,8 @@ CREATE TABLE [dbo].[p_etlate_persnel] (
     [code_dy] nvarchar(50) NULL,
     [DateG_fal] nvarchar(10) NULL,
     [UserName] nvarchar(200) NULL,
-    [Pas] nvarchar(50) NULL
+    [Pas] nvarchar(50) NULL,
+    [monbaile] nvarchar(11) NOT NULL DEFAULT ((''))
 )
 GO
 
@@ -2801,7 +2802,7 @@ GO
 CREATE TABLE [dbo].[p_Ev_Anvae_Hokm] (
     [olaviat] int NULL,
     [anvan] nvarchar(50) NULL,
-    [noe] smallint NULL,
+    [noe] nvarchar(50) NULL,
     [zaman] nvarchar(50) NULL,
     [vaziat] nvarchar(50) NULL,
     [Sabt] bit NULL,

@@ -5,8 +5,10 @@ Imports Miritor
 ' Miritor's payroll jobs through its own code; the window test runs against the SQL Server
 ' stand-in that the test run starts (build.sh).
 Public Class PayrollTests
-    Const Company As String = "server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= "
-    Const Sys As String = "server=127.0.0.1; database=Fensaro_Sys ;user id =fensaro ; password= "
+    ' The stand-in of this run: SQLSTANDIN_SERVER (e.g. "127.0.0.1,14341"), else this machine.
+    Shared ReadOnly Server As String = If(Environment.GetEnvironmentVariable("SQLSTANDIN_SERVER"), "127.0.0.1")
+    Shared ReadOnly Company As String = "server=" & Server & "; database=FensaroCompany ;user id =fensaro ; password= "
+    Shared ReadOnly Sys As String = "server=" & Server & "; database=Fensaro_Sys ;user id =fensaro ; password= "
 
     ' Fensaro sits in the suite's bin/, as at a real start.
     Shared Sub New()
@@ -81,7 +83,7 @@ Public Class PayrollTests
 
     ' Fensaro's step before opening the window hands the sign-in to calriro, and the window's
     ' designer code initialises its DevComponents Bar through ISupportInitialize.
-    <Fact(Skip:="needs calriro.exe fully built in bin/")>
+    <Fact>
     Public Sub PayrollMainWindowOpensForTheSignedInCompany()
         Fensaro.set_data.con = New SqlConnection(Company)
         Fensaro.set_data.con_Sys = New SqlConnection(Sys)
