@@ -183,6 +183,55 @@ Partial Public Class PayrollTests
         End Try
     End Sub
 
+    ' The tax groups the tax list files staff under.
+    <Fact>
+    Public Sub TaxGroupIsSaved()
+        SignIn()
+        Dim name As String = "گروه " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim f As New A_Frm_Etelaate_Maliat
+        f.Show()
+        Application.DoEvents()
+        Field(Of Control)(f, "TextboxX_fensaroAll1").Text = ""
+        Field(Of Control)(f, "TextboxX_fensaroAll2").Text = name
+        Dim t As Timer = AnswerYes()
+        Try
+            Run(f, "sabt_gorohe_maliati")
+        Finally
+            t.Stop()
+            f.Close()
+        End Try
+        Dim rows As DataTable = Query("select code_gorohe_maliati from p_gorohe_maliati where name_gorohe_maliati=@p0 and code_dy=@p1", name, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.True(CInt(rows.Rows(0)(0)) > 0)
+    End Sub
+
+    ' The workshops the social-security list is made for.
+    <Fact>
+    Public Sub InsuranceWorkshopIsSaved()
+        SignIn()
+        Dim number As String = CStr(New Random().Next(1000000, 9999999))
+        Dim f As New A_Frm_Etelaate_Bime
+        f.Show()
+        Application.DoEvents()
+        Field(Of Control)(f, "TextboxX_chekadAll9").Text = ""
+        Field(Of Control)(f, "TextboxX_chekadAll24").Text = number
+        Field(Of Control)(f, "TextboxX_chekadAll1").Text = "کارگاه دهیاری"
+        Field(Of Control)(f, "TextboxX_chekadAll11").Text = "دهیار"
+        Field(Of Control)(f, "TextboxX_chekadAll6").Text = "شعبه ۱"
+        Field(Of Control)(f, "TextboxX_chekadAll12").Text = "میدان اصلی"
+        f.code_sazeman = 3
+        Dim t As Timer = AnswerYes()
+        Try
+            Run(f, "sabt_kargah")
+        Finally
+            t.Stop()
+            f.Close()
+        End Try
+        Dim rows As DataTable = Query("select name_kargah,code_sazeman from p_kargah where shomare_kargah=@p0 and code_dy=@p1", number, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("کارگاه دهیاری", rows.Rows(0)("name_kargah").ToString().Trim())
+    End Sub
+
     ' --- rules the jobs rest on ---
 
     ' A leaving decree must be a non-pay decree issued at the end of employment; the save stops
