@@ -232,6 +232,38 @@ Partial Public Class PayrollTests
         Assert.Equal("کارگاه دهیاری", rows.Rows(0)("name_kargah").ToString().Trim())
     End Sub
 
+    ' The bank accounts salaries are paid from, which the payment vouchers and bank files name.
+    <Fact>
+    Public Sub BankAccountIsSaved()
+        SignIn()
+        Dim account As String = CStr(New Random().Next(10000000, 99999999))
+        Dim edition As Integer = Miritor.set_narmafzar.NoeMali
+        Miritor.set_narmafzar.NoeMali = 0
+        Dim f As New A_Frm_Bank
+        Try
+            f.Show()
+            Application.DoEvents()
+            f.code_sazeman = 5 : f.code_g = 1 : f.code_k = 2 : f.code_m = 3 : f.code_t = CInt(account)
+            Field(Of Control)(f, "TextboxX_chekadAll1").Text = ""
+            Field(Of Control)(f, "TextboxX_chekadAll8").Text = "بانک ملی"
+            Field(Of Control)(f, "TextboxX_chekadAll3").Text = account
+            Field(Of Control)(f, "TextBoxX1").Text = "بانک ملی جاری"
+            Field(Of Control)(f, "TextboxX_chekadAll4").Text = "02100000000"
+            Dim t As Timer = AnswerYes()
+            Try
+                Run(f, "sabt")
+            Finally
+                t.Stop()
+            End Try
+        Finally
+            f.Close()
+            Miritor.set_narmafzar.NoeMali = edition
+        End Try
+        Dim rows As DataTable = Query("select code_bank,code_sazeman,telphone from p_bank where shomare_hesab=@p0", account)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(5, CInt(rows.Rows(0)("code_sazeman")))
+    End Sub
+
     ' --- rules the jobs rest on ---
 
     ' A leaving decree must be a non-pay decree issued at the end of employment; the save stops
