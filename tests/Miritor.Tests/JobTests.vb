@@ -7,9 +7,13 @@ Partial Public Class PayrollTests
     ' The scope (organisation codes) every row of these tests is written under.
     Const Scope As String = "t-miritor"
 
+    ' What the programs install at start so that Mono's grids show their bound columns.
+    Private Shared gridsBound As Boolean
+
     ' What Fensaro leaves once its licence check has passed: the company and system
     ' connections and the signed-in user, then the payroll's scope.
     Private Shared Sub SignIn()
+        If Not gridsBound Then fensaro.GridBinding.Install() : gridsBound = True
         If Fensaro.set_data.con.State <> ConnectionState.Open Then
             Fensaro.set_data.con.ConnectionString = Company
             Fensaro.set_data.con.Open()
@@ -262,6 +266,31 @@ Partial Public Class PayrollTests
         Dim rows As DataTable = Query("select code_bank,code_sazeman,telphone from p_bank where shomare_hesab=@p0", account)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal(5, CInt(rows.Rows(0)("code_sazeman")))
+    End Sub
+
+    ' The monthly salary list (before payslips) lists the staff whose pay was calculated that month.
+    <Fact>
+    Public Sub MonthlySalaryListShowsTheCalculatedStaff()
+        SignIn()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Query("insert into p_etlate_persnel(code_p,name_p,family_p,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'رضا',N'نوری',1,0,'0','0','0','0',@p1)", code, Scope)
+        Query("insert into p_M_Mohasebe_Hogog(sal_jari,mah_jari,code_p,noe_amalkar,name_amalkar,magdar,olaviat,code_estakhdam,noe,code_a,code_sh,code_b,code_da,code_dy) values(1402,5,@p0,'sum_daryafti',N'جمع دریافتی',25000000,'1',9,1,'0','0','0','0',@p1)", code, Scope)
+        Dim f As New G_Frm_M_gozaresh_Hogog01a
+        Try
+            f.Show()
+            Application.DoEvents()
+            Field(Of Control)(f, "te1").Text = "9"
+            Field(Of Control)(f, "t1").Text = "1402"
+            Field(Of ComboBox)(f, "c1").SelectedIndex = 4
+            Run(f, "dg2_show")
+            Application.RaiseIdle(EventArgs.Empty)
+            Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).Trim() = code)
+            Assert.Equal("رضا نوری", CStr(row.Cells(1).Value))
+            Assert.Equal(CStr(grid.Rows.Count), Field(Of Control)(f, "t5").Text)
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     ' --- rules the jobs rest on ---
