@@ -770,7 +770,7 @@ CREATE TABLE [dbo].[p_etlate_persnel] (
     [sh_shanasname] nvarchar(50) NULL,
     [sh_seryal_a] nvarchar(50) NULL,
     [sh_seryal_b] nvarchar(50) NULL,
-    [code_mali] int NULL DEFAULT ((0)),
+    [code_mali] nvarchar(10) NULL,
     [tarikh_tavalod] nvarchar(10) NULL,
     [tarikh_sodor] nvarchar(10) NULL,
     [pic] image NULL,
