@@ -132,4 +132,172 @@ Friend Module BudgetGrid
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>A totals box: its number shown with thousands separators, the caret kept at the end.</summary>
+    Public Sub Thousands(ByVal t As TextBox)
+        Dim v As Decimal
+        If Not Decimal.TryParse(Replace(t.Text, ",", ""), v) Then Exit Sub
+        Dim s As String = Format(v, "###,###,###,###,###,###,###,###")
+        If s <> t.Text Then t.Text = s
+        t.SelectionStart = Len(t.Text)
+    End Sub
+
+    ''' <summary>
+    ''' KeyDown of an entry field: Enter (and Down, but not in a list) moves to the next field in
+    ''' tab order, Up to the previous one.
+    ''' </summary>
+    Public Sub NextField(ByVal f As Form, ByVal sender As Object, ByVal e As KeyEventArgs)
+        Dim c As Control = TryCast(sender, Control)
+        If c Is Nothing Then Exit Sub
+        Dim list As Boolean = TypeOf c Is ComboBox
+        If e.KeyCode = Keys.Enter Or (e.KeyCode = Keys.Down And Not list) Then
+            e.SuppressKeyPress = True
+            f.SelectNextControl(c, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up And Not list Then
+            e.SuppressKeyPress = True
+            f.SelectNextControl(c, False, True, True, True)
+        End If
+    End Sub
+End Module
+
+''' <summary>
+''' The budget forms' menus: each opens the sibling form of the same stage (pi proposed, ms
+''' approved, mtp proposed amendment, mt amendment), as the forms' own menu handlers do.
+''' </summary>
+Friend Module BudgetMenu
+
+    ''' <summary>The stage a form's noe_form names.</summary>
+    Public Function StageOf(ByVal noe_form As String) As String
+        Select Case LCase(If(noe_form, ""))
+            Case "budget_mosavab" : Return "ms"
+            Case "budget_motamem" : Return "mt"
+            Case "budget_motamem_p" : Return "mtp"
+            Case Else : Return "pi"
+        End Select
+    End Function
+
+    Private Function NoeForm(ByVal stage As String) As String
+        Select Case stage
+            Case "ms" : Return "Budget_Mosavab"
+            Case "mt" : Return "Budget_Motamem"
+            Case "mtp" : Return "Budget_Motamem_P"
+            Case Else : Return "Budget_Pishnahadi"
+        End Select
+    End Function
+
+    Private Function Allowed(ByVal right As String) As Boolean
+        If DastrasiKarbaranJadid = True Then Return True
+        Try
+            Return CBool(set_data.dtab.Rows(0).Item(right))
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>The years and kinds whose budget uses the 99 forms.</summary>
+    Private Function Is99() As Boolean
+        Return (set_data.salmali >= 1399 And set_narmafzar.NoeMali = 1) Or (set_data.salmali >= 1402 And set_narmafzar.NoeMali = 3)
+    End Function
+
+    Private Sub Open(ByVal f As Form)
+        f.ShowDialog()
+        f.Dispose()
+    End Sub
+
+    Public Sub OpenDaramad(ByVal stage As String)
+        Try
+            Select Case stage
+                Case "ms"
+                    If Allowed("budje_ms_d") Then Open(Form_Budget_Mosavab_Daramad1)
+                Case "mt"
+                    If Allowed("budje_mt_d") Then Open(Form_Budget_Motamem_Daramad)
+                Case "mtp"
+                    If Allowed("budje_mt_p_d") Then Open(Form_Budget_Motamem_Daramad_p)
+                Case Else
+                    If Not Allowed("budje_p_d") Then Exit Sub
+                    If set_narmafzar.NoeMali = 5 Then
+                        Open(Form_Budget_Pishnahadi_Daramad11shora)
+                    ElseIf set_narmafzar.NoeMali = 1 And set_data.salmali >= 1399 Then
+                        Open(Form_Budget_Pishnahadi_Daramad99)
+                    Else
+                        Open(Form_Budget_Pishnahadi_Daramad11a)
+                    End If
+            End Select
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub OpenJari(ByVal stage As String)
+        Try
+            Select Case stage
+                Case "ms"
+                    If Not Allowed("budje_ms_h_j") Then Exit Sub
+                    If Is99() Then Open(Form_Budget_Mosavab_Hazine_Jari99) Else Open(Form_Budget_Mosavab_Hazine_Jari)
+                Case "mt"
+                    If Not Allowed("budje_mt_h_d") Then Exit Sub
+                    If Is99() Then Open(Form_Budget_Motamem_Hazine_Jari99) Else Open(Form_Budget_Motamem_Hazine_Jari)
+                Case "mtp"
+                    If Not Allowed("budje_mt_p_h_j") Then Exit Sub
+                    If Is99() Then Open(Form_Budget_Motamem_Hazine_Jari_p99) Else Open(Form_Budget_Motamem_Hazine_Jari_p)
+                Case Else
+                    If Not Allowed("budje_p_h_j") Then Exit Sub
+                    If set_narmafzar.NoeMali = 5 And set_data.salmali > 1400 Then
+                        Open(Form_Budget_Pishnahadi_Hazine_JariShora1401)
+                    ElseIf set_narmafzar.NoeMali = 5 Then
+                        Open(Form_Budget_Pishnahadi_Hazine_JariShora)
+                    ElseIf set_narmafzar.NoeMali = 1 And set_data.salmali >= 1399 Then
+                        Open(Form_Budget_Pishnahadi_Hazine_Jari99)
+                    Else
+                        Open(Form_Budget_Pishnahadi_Hazine_Jari11)
+                    End If
+            End Select
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub OpenOmrani(ByVal stage As String)
+        Try
+            If stage = "ms" AndAlso Not Allowed("budje_ms_h_o") Then Exit Sub
+            If stage = "mt" AndAlso Not Allowed("budje_mt_h_o") Then Exit Sub
+            If stage = "mtp" AndAlso Not Allowed("budje_mt_p_h_o") Then Exit Sub
+            If Is99() Then
+                Form_Budget_Pishnahadi_Hazine_Omrani99.noe_form = NoeForm(stage)
+                Open(Form_Budget_Pishnahadi_Hazine_Omrani99)
+            Else
+                Form_Budget_Pishnahadi_Hazine_Omrani1.noe_form = NoeForm(stage)
+                Open(Form_Budget_Pishnahadi_Hazine_Omrani1)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Sub OpenSabt(ByVal stage As String)
+        Form_Budget_Mosavab1.noe_form = NoeForm(stage)
+        Open(Form_Budget_Mosavab1)
+    End Sub
+
+    ''' <summary>The chart of accounts, where the main form lets this user open it.</summary>
+    Public Sub OpenTarifHasab()
+        Try
+            If Form_Main_mali_a1.تعریفسرفصلهایحسابداریToolStripMenuItem.Enabled = True Then
+                Form_tarif_hasab.ShowDialog()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>The help page of the stage.</summary>
+    Public Sub Help(ByVal stage As String)
+        Dim page As String
+        Select Case stage
+            Case "ms" : page = "Page3309.htm"
+            Case "mt" : page = "Page2907.htm"
+            Case "mtp" : page = "Page291.htm"
+            Case Else : page = "Page3306.htm"
+        End Select
+        Try
+            Process.Start(set_data.buffer & "" & Form_Main_mali_a1.Helpe_Name & "help_Dehyari_files\" & page)
+        Catch ex As Exception
+        End Try
+    End Sub
 End Module

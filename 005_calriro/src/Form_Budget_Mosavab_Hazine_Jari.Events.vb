@@ -1,0 +1,58 @@
+Option Compare Text
+
+Partial Public Class Form_Budget_Mosavab_Hazine_Jari
+
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        BudgetGrid.SaveCell(DataGridView1, "budje_pishnahadi_hazinejari", e.RowIndex, e.ColumnIndex)
+        set_jammablag()
+    End Sub
+
+    Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
+        BudgetGrid.LockCells(DataGridView1, sabt_form, 4, 5)
+    End Sub
+
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        BudgetGrid.DataError(DataGridView1, e)
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 4, 5)
+    End Sub
+
+    Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
+        ' Up from the first row goes back to the search boxes.
+        If e.KeyCode = Keys.Up AndAlso DataGridView1.CurrentCell IsNot Nothing AndAlso DataGridView1.CurrentCell.RowIndex = 0 Then
+            e.Handled = True
+            TextBoxX11.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBoxX11_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxX11.KeyDown
+        If e.KeyCode = Keys.Right Then TextBoxX12.Focus()
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(4)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub TextBoxX11_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX11.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub TextBoxX12_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX12.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,60 @@
+Option Compare Text
+
+Partial Public Class Form_Budget_Motamem_Hazine_Jari_p99
+
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        jostajo = False
+        DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        BudgetGrid.SaveCell(DataGridView1, "budje_pishnahadi_hazinejari", e.RowIndex, e.ColumnIndex)
+        set_jammablag()
+    End Sub
+
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        BudgetGrid.DataError(DataGridView1, e)
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 4, 5)
+    End Sub
+
+    Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
+        ' Up from the first row goes back to the search boxes.
+        If e.KeyCode = Keys.Up AndAlso DataGridView1.CurrentCell IsNot Nothing AndAlso DataGridView1.CurrentCell.RowIndex = 0 Then
+            e.Handled = True
+            TextBoxX11.Focus()
+        End If
+    End Sub
+
+    Private Sub Form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.KeyCode = Keys.F4 Then SaveToolStripButton.PerformClick()
+        If e.KeyCode = Keys.F5 Or e.KeyCode = Keys.F7 Then ToolStripButton3.PerformClick()
+        If e.KeyCode = Keys.F8 Then ToolStripButton1.PerformClick()
+    End Sub
+
+    Private Sub TextBoxX11_Enter(sender As Object, e As EventArgs) Handles TextBoxX11.Enter
+        ' While searching, reloading the grid leaves the focus in the search box.
+        jostajo = True
+    End Sub
+
+    Private Sub TextBoxX11_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX11.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub TextBoxX12_Enter(sender As Object, e As EventArgs) Handles TextBoxX12.Enter
+        ' While searching, reloading the grid leaves the focus in the search box.
+        jostajo = True
+    End Sub
+
+    Private Sub TextBoxX12_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX12.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,156 @@
+Option Compare Text
+
+Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
+
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        jostajo = False
+        DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        sabt2(e.RowIndex)
+        set_jammablag()
+    End Sub
+
+    Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
+        BudgetGrid.LockCells(DataGridView1, sabt_form, 2, 3, 4, 5, 7, 8)
+    End Sub
+
+    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
+        BudgetGrid.DataError(DataGridView1, e)
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 2, 3, 4, 5, 7, 8)
+    End Sub
+
+    Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
+        ' Up from the first row goes back to the search boxes.
+        If e.KeyCode = Keys.Up AndAlso DataGridView1.CurrentCell IsNot Nothing AndAlso DataGridView1.CurrentCell.RowIndex = 0 Then
+            e.Handled = True
+            TextBoxX11.Focus()
+        End If
+    End Sub
+
+    Private Sub HelpToolStripButton_Click(sender As Object, e As EventArgs) Handles HelpToolStripButton.Click
+        BudgetMenu.Help("pi")
+    End Sub
+
+    Private Sub TextBoxX1_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX1.TextChanged
+        BudgetGrid.Thousands(TextBoxX1)
+    End Sub
+
+    Private Sub TextBoxX10_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX10.TextChanged
+        BudgetGrid.Thousands(TextBoxX10)
+    End Sub
+
+    Private Sub TextBoxX11_Enter(sender As Object, e As EventArgs) Handles TextBoxX11.Enter
+        ' While searching, reloading the grid leaves the focus in the search box.
+        jostajo = True
+    End Sub
+
+    Private Sub TextBoxX11_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxX11.KeyDown
+        If e.KeyCode = Keys.Right Then TextBoxX12.Focus()
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(2)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub TextBoxX11_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX11.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub TextBoxX12_Enter(sender As Object, e As EventArgs) Handles TextBoxX12.Enter
+        ' While searching, reloading the grid leaves the focus in the search box.
+        jostajo = True
+    End Sub
+
+    Private Sub TextBoxX12_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxX12.KeyDown
+        If e.KeyCode = Keys.Left Then TextBoxX11.Focus()
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.SkyBlue
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(2)
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub TextBoxX12_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX12.TextChanged
+        BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
+    End Sub
+
+    Private Sub TextBoxX2_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX2.TextChanged
+        BudgetGrid.Thousands(TextBoxX2)
+    End Sub
+
+    Private Sub TextBoxX20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxX20.KeyDown
+        Try
+            DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+            Me.ActiveControl = DataGridView1
+            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub TextBoxX20_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX20.TextChanged
+        TextBoxX20.Text = Format(Val(Replace(TextBoxX20.Text, "/", "")), "####/##/##")
+        TextBoxX20.SelectionStart = Len(TextBoxX20.Text)
+    End Sub
+
+    Private Sub TextBoxX3_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX3.TextChanged
+        BudgetGrid.Thousands(TextBoxX3)
+    End Sub
+
+    Private Sub TextBoxX4_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX4.TextChanged
+        BudgetGrid.Thousands(TextBoxX4)
+    End Sub
+
+    Private Sub TextBoxX5_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX5.TextChanged
+        BudgetGrid.Thousands(TextBoxX5)
+    End Sub
+
+    Private Sub TextBoxX6_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX6.TextChanged
+        BudgetGrid.Thousands(TextBoxX6)
+    End Sub
+
+    Private Sub TextBoxX7_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX7.TextChanged
+        BudgetGrid.Thousands(TextBoxX7)
+    End Sub
+
+    Private Sub TextBoxX8_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX8.TextChanged
+        BudgetGrid.Thousands(TextBoxX8)
+    End Sub
+
+    Private Sub TextBoxX9_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX9.TextChanged
+        BudgetGrid.Thousands(TextBoxX9)
+    End Sub
+
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        BudgetMenu.OpenTarifHasab()
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        dg_show()
+    End Sub
+
+    Private Sub برآوردهزینههایجاریToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles برآوردهزینههایجاریToolStripMenuItem.Click
+        BudgetMenu.OpenJari("pi")
+    End Sub
+
+    Private Sub برآوردهزینههایعمرانیToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles برآوردهزینههایعمرانیToolStripMenuItem.Click
+        BudgetMenu.OpenOmrani("pi")
+    End Sub
+
+End Class

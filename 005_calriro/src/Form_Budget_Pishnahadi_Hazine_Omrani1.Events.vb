@@ -1,0 +1,77 @@
+Option Compare Text
+
+Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
+
+    Private Sub ToolStripButton13_Click(sender As Object, e As EventArgs) Handles ToolStripButton13.Click
+        delete()
+    End Sub
+
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub cm1_KeyDown(sender As Object, e As KeyEventArgs) Handles cm1.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t1_KeyDown(sender As Object, e As KeyEventArgs) Handles t1.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t10_KeyDown(sender As Object, e As KeyEventArgs) Handles t10.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t11_KeyDown(sender As Object, e As KeyEventArgs) Handles t11.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t12_KeyDown(sender As Object, e As KeyEventArgs) Handles t12.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t14_KeyDown(sender As Object, e As KeyEventArgs) Handles t14.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t16_KeyDown(sender As Object, e As KeyEventArgs) Handles t16.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t17_KeyDown(sender As Object, e As KeyEventArgs) Handles t17.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t19_KeyDown(sender As Object, e As KeyEventArgs) Handles t19.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t2_KeyDown(sender As Object, e As KeyEventArgs) Handles t2.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t4_KeyDown(sender As Object, e As KeyEventArgs) Handles t4.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t5_KeyDown(sender As Object, e As KeyEventArgs) Handles t5.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t6_KeyDown(sender As Object, e As KeyEventArgs) Handles t6.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t7_KeyDown(sender As Object, e As KeyEventArgs) Handles t7.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t8_KeyDown(sender As Object, e As KeyEventArgs) Handles t8.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+    Private Sub t9_KeyDown(sender As Object, e As KeyEventArgs) Handles t9.KeyDown
+        BudgetGrid.NextField(Me, sender, e)
+    End Sub
+
+End Class
