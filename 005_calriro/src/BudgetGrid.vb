@@ -158,6 +158,55 @@ Friend Module BudgetGrid
             f.SelectNextControl(c, False, True, True, True)
         End If
     End Sub
+    ''' <summary>
+    ''' Marks this unit's budget of the year registered (value 1) or open again (0) in budje_date:
+    ''' flagField is the stage's sabt_ column; dateField, when given, takes dateText.
+    ''' </summary>
+    Public Sub Register(ByVal flagField As String, ByVal dateField As String, ByVal dateText As String, ByVal value As Integer)
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "update budje_date set " & flagField & "=@v" & If(dateField <> "", ", " & dateField & "=@d", "") &
+            " where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali"
+        cmd.Parameters.AddWithValue("@v", value)
+        cmd.Parameters.AddWithValue("@d", Trim(If(dateText, "")))
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.ExecuteNonQuery()
+    End Sub
+    ''' <summary>
+    ''' Reads whether this unit's budget of the year is registered at the stage (flagField) and its
+    ''' date (dateField, into dateText); when budje_date has no line yet, adds one, unregistered,
+    ''' dated today.
+    ''' </summary>
+    Public Function Registered(ByVal flagField As String, ByVal dateField As String, ByRef dateText As String) As Boolean
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = ClsFunction.setcon()
+        cmd.CommandText = "select " & dateField & ", " & flagField & " from budje_date where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali"
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        Dim dt As New DataTable
+        Using da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count > 0 Then
+            dateText = Trim(dt.Rows(0)(0).ToString)
+            If dateText = "" Then dateText = set_data.date_roze
+            Return Val(dt.Rows(0)(1).ToString) = 1 Or dt.Rows(0)(1).ToString = "True"
+        End If
+        dateText = set_data.date_roze
+        cmd.CommandText = "insert into budje_date(salmali,code_a,code_sh,code_b,code_da,code_dy," & dateField & "," & flagField & ") values(@salmali,@code_a,@code_sh,@code_b,@code_da,@code_dy,@d,0)"
+        cmd.Parameters.AddWithValue("@d", If(dateText, ""))
+        cmd.ExecuteNonQuery()
+        Return False
+    End Function
 End Module
 
 ''' <summary>
@@ -301,3 +350,4 @@ Friend Module BudgetMenu
         End Try
     End Sub
 End Module
+

@@ -46,4 +46,24 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
         BudgetGrid.Filter(DataGridView1, TextBoxX11.Text, TextBoxX12.Text)
     End Sub
 
+    Private Sub Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        LabelX28.Text = ArgaBe
+        Dim data As New DataTable
+        data = objDbfunctions.FunQry(" select shoro from sal_mali where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code=" & Val(set_data.id_salmali) & " ", ClsFunction.DataType.DataTable)
+        If data.Rows.Count > 0 Then sal = Val(Mid(data.Rows(0)(0).ToString, 1, 4))
+        DataGridView1.Columns(2).HeaderText = sal.ToString
+        DataGridView1.Columns(4).HeaderText = sal.ToString
+        dg_show()
+        Dim tarikh As String = ""
+        sabt_form = BudgetGrid.Registered("sabt_daramad_mosavab", "date_mosavab", tarikh)
+        TextBoxX20.Text = tarikh
+        TextBoxX20.Enabled = False
+        SaveToolStripButton.Enabled = Not sabt_form
+        ToolStripButton1.Enabled = sabt_form
+        ToolStripButton3.Enabled = Not sabt_form
+        PrintToolStripButton.Enabled = sabt_form
+        ToolStripButton5.Enabled = Not sabt_form
+        set_jammablag()
+    End Sub
+
 End Class

@@ -61,4 +61,25 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari
         Me.Close()
     End Sub
 
+    Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
+        If SaveToolStripButton.Enabled = False Then Exit Sub
+        If IsDate(shamsi_to_miliadi.tabdil(TextBoxX20.Text)) = False Then
+            Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            Exit Sub
+        End If
+        Try
+            DataGridView1.EndEdit()
+            DataGridView1.CurrentCell = Nothing
+        Catch ex As Exception
+        End Try
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
+        BudgetGrid.Register("sabt_hazinejari_motamem", "date_motamem", TextBoxX20.Text, 1)
+        sabt_form = True
+        SaveToolStripButton.Enabled = False
+        ToolStripButton1.Enabled = True
+        ToolStripButton3.Enabled = False
+        PrintToolStripButton.Enabled = True
+        TextBoxX20.Enabled = False
+    End Sub
+
 End Class

@@ -44,7 +44,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari_p
 
         End Try
     End Sub
-    Private Sub Form_Budget_Pishnahadi_Hazine_Jari_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Jari_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Type 5 hides the side panel and locks the window to one fixed size.
         If set_narmafzar.NoeMali = 5 Then

@@ -95,4 +95,62 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora
         BudgetMenu.OpenSabt("pi")
     End Sub
 
+    Private Sub SaveToolStripButton_Click(sender As Object, e As EventArgs) Handles SaveToolStripButton.Click
+        If SaveToolStripButton.Enabled = False Then Exit Sub
+        If IsDate(shamsi_to_miliadi.tabdil(TextBoxX20.Text)) = False Then
+            Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            Exit Sub
+        End If
+        Try
+            DataGridView1.EndEdit()
+            DataGridView1.CurrentCell = Nothing
+        Catch ex As Exception
+        End Try
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
+        BudgetGrid.Register("sabt_hazinejari_pishnahadi", "date_pishnahadi", TextBoxX20.Text, 1)
+        sabt_form = True
+        SaveToolStripButton.Enabled = False
+        ToolStripButton1.Enabled = True
+        ToolStripButton3.Enabled = False
+        PrintToolStripButton.Enabled = True
+        ToolStripButton5.Enabled = False
+        TextBoxX20.Enabled = False
+    End Sub
+
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+        If ToolStripButton1.Enabled = False Then Exit Sub
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق برگشت ثبت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
+        BudgetGrid.Register("sabt_hazinejari_pishnahadi", "", "", 0)
+        sabt_form = False
+        SaveToolStripButton.Enabled = True
+        ToolStripButton1.Enabled = False
+        ToolStripButton3.Enabled = True
+        PrintToolStripButton.Enabled = False
+        ToolStripButton5.Enabled = True
+    End Sub
+
+    Private Sub Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        LabelX28.Text = ArgaBe
+        dg_show()
+        Dim tarikh As String = ""
+        sabt_form = BudgetGrid.Registered("sabt_hazinejari_pishnahadi", "date_pishnahadi", tarikh)
+        TextBoxX20.Text = tarikh
+        TextBoxX20.Enabled = False
+        SaveToolStripButton.Enabled = Not sabt_form
+        ToolStripButton1.Enabled = sabt_form
+        ToolStripButton3.Enabled = Not sabt_form
+        PrintToolStripButton.Enabled = sabt_form
+        ToolStripButton5.Enabled = Not sabt_form
+        set_jammablag()
+    End Sub
+
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
+        set_data.SetCodeBodje()
+        If set_narmafzar.NoeMali = 3 Then
+            Me.Text = "بودجه پیشنهادی _ برآورد مصارف - دهیاری " & name_dy & "_سال" & set_data.salmali
+        Else
+            Me.Text = "بودجه پیشنهادی _ برآورد مصارف_سال" & set_data.salmali
+        End If
+    End Sub
+
 End Class

@@ -74,4 +74,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         BudgetGrid.NextField(Me, sender, e)
     End Sub
 
+    Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs) Handles ToolStripButton11.Click
+        sabt_k()
+    End Sub
+
 End Class

@@ -130,4 +130,16 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
         BudgetMenu.OpenSabt(BudgetMenu.StageOf(noe_form))
     End Sub
 
+    Private Sub NewToolStripButton_Click(sender As Object, e As EventArgs) Handles NewToolStripButton.Click
+        Form_Budget_Pishnahadi_Hazine_Omrani_KeyDown(Me, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Form_Budget_Pishnahadi_Hazine_Omrani_KeyDown(Me, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
+        delete()
+    End Sub
+
 End Class
