@@ -6,4 +6,13 @@ Partial Public Class Form_Budget_Masaref2
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
+        set_data.SetCodeBodje()
+    End Sub
+
+    Private Sub Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        LabelX28.Text = ArgaBe
+        set_jammablag()
+    End Sub
+
 End Class

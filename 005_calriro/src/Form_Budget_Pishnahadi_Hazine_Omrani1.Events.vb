@@ -78,4 +78,10 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         sabt_k()
     End Sub
 
+    Private Sub t1_TextChanged(sender As Object, e As EventArgs) Handles t1.TextChanged
+        ' The date box takes the 4/2/2 mask as the budget forms' date boxes do.
+        t1.Text = Format(Val(Replace(t1.Text, "/", "")), "####/##/##")
+        t1.SelectionStart = Len(t1.Text)
+    End Sub
+
 End Class

@@ -142,4 +142,31 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
         delete()
     End Sub
 
+    Private Sub t1_TextChanged(sender As Object, e As EventArgs) Handles t1.TextChanged
+        ' The date box takes the 4/2/2 mask as the budget forms' date boxes do.
+        t1.Text = Format(Val(Replace(t1.Text, "/", "")), "####/##/##")
+        t1.SelectionStart = Len(t1.Text)
+    End Sub
+
+    Private Sub t14_TextChanged(sender As Object, e As EventArgs) Handles t14.TextChanged
+        ' The operation is looked up by both codes, t12 and t14, so a new unit code looks it up again.
+        t12_TextChanged(sender, e)
+    End Sub
+
+    ''' <summary>The funding-source grid: only the credit (column 3) is typed, and saved as it is left.</summary>
+    Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
+        BudgetGrid.LockCells(DataGridView1, sabt_form, 3)
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 3)
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        If e.RowIndex < 0 Or e.RowIndex >= DataGridView1.Rows.Count - 1 Then Exit Sub
+        If Trim(DataGridView1.Rows(e.RowIndex).Cells(0).Value & "") = "" Then Exit Sub
+        sabt_manabe_tamin()
+        set_jammablag()
+    End Sub
+
 End Class
