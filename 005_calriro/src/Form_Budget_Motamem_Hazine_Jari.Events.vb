@@ -82,4 +82,9 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari
         TextBoxX20.Enabled = False
     End Sub
 
+    Private Sub DataGridView1_Scroll(sender As Object, e As ScrollEventArgs) Handles DataGridView1.Scroll
+        ' This keeps the header grid DataGridView11 horizontally aligned with DataGridView1.
+        DataGridView11.HorizontalScrollingOffset = DataGridView1.HorizontalScrollingOffset
+    End Sub
+
 End Class

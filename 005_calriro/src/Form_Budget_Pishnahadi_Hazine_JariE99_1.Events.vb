@@ -129,4 +129,9 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
         End If
     End Sub
 
+    Private Sub ch1_CheckedChanged(sender As Object, e As EventArgs) Handles ch1.CheckedChanged
+        ' dg_show reads ch1 ("all accounts"), so the grid is shown again.
+        dg_show()
+    End Sub
+
 End Class
