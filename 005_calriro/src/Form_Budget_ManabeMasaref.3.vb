@@ -9,7 +9,7 @@ Partial Public Class Form_Budget_ManabeMasaref
 
     Dim form_sabt As Boolean
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Try
             DataGridView1.EndEdit()
         Catch ex As Exception
@@ -86,7 +86,7 @@ Partial Public Class Form_Budget_ManabeMasaref
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Try
             DataGridView1.EndEdit()
         Catch ex As Exception
@@ -149,7 +149,7 @@ Partial Public Class Form_Budget_ManabeMasaref
         End If
     End Sub
 
-    Private Sub t3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t3.KeyUp
         If noe_form = "Budget_Pishnahadi" Then
             objDbfunctions.FunQry("update   budje_masaref " & _
                           " set  MabP='" & Val(t3.Text.Replace(",", "").Replace("،", "")) & "'," & _
@@ -207,7 +207,7 @@ Partial Public Class Form_Budget_ManabeMasaref
         End If
     End Sub
 
-    Private Sub t4_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t4_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t4.KeyUp
         If noe_form = "Budget_Pishnahadi" Then
             objDbfunctions.FunQry("update   budje_masaref " & _
                          " set  MabPM='" & Val(t4.Text.Replace(",", "").Replace("،", "")) & "'," & _

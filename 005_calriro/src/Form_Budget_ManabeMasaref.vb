@@ -10,7 +10,7 @@ Partial Public Class Form_Budget_ManabeMasaref
     Friend WithEvents t7 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents t8 As calriro.fensaroTexbox.TextboxX_fensaro
 
-    Private Sub Form_Budget_mosavab_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_mosavab_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LabelX28.Text = ArgaBe
 
         '-----پیشنهادی

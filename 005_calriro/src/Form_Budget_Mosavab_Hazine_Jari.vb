@@ -8,7 +8,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
     ''' NoeMali is 3, income reads code_g 6 and expenses read code_g 7. For any other type, income
     ''' reads code_g 7 and expenses read code_g 8.
     ''' </summary>
-    Private Sub Form_Budget_Pishnahadi_Hazine_Jari_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Jari_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If set_narmafzar.NoeMali <> 3 Then
             If set_data.salmali < 1399 Then
                 ' ALTER VIEW redefines budje_pishnahadi_daramad_show and

@@ -14,7 +14,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
     ''' budje_pishnahadi_hazinejari_show sees the shape chosen by the last load, based on its
     ''' NoeMali and salmali.
     ''' </summary>
-    Private Sub Form_Budget_Pishnahadi_Daramad_Load(sender As Object, e As EventArgs)
+    Private Sub Form_Budget_Pishnahadi_Daramad_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' NoeMali 3 uses a different group numbering. Its revenue is group '6' and its current
         ' expense is group '7'. Every other type uses '7' for revenue and '8' for expense.
         If NoeMali <> 3 Then
@@ -139,7 +139,7 @@ ClsFunction.DataType.DataTable)
 
     End Sub
 
-    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
         Try
             ' Opens the PDF with whatever program the system associates with it. The file must be
             ' in the buffer folder. Any failure, such as a missing file or no associated program,
@@ -150,7 +150,7 @@ ClsFunction.DataType.DataTable)
         End Try
     End Sub
 
-    Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton7_Click(sender As Object, e As EventArgs) Handles ToolStripButton7.Click
         Try
             ' The workbook name is built from name_dy, so each village needs its own file in the
             ' FileDeleteBodje subfolder. Errors are caught the same way as for the guide.
@@ -159,22 +159,22 @@ ClsFunction.DataType.DataTable)
 
         End Try
     End Sub
-    Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles ToolStripButton8.Click
 
     End Sub
-    Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs) Handles ToolStripButton9.Click
         ' The update must run before dg_show so the refreshed grid reads the recomputed values.
         Updatedarsad99daramadOlde(id_salmali)
         dg_show()
 
     End Sub
 
-    Private Sub تنظیماتToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub تنظیماتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تنظیماتToolStripMenuItem.Click
         ' Opened modally, so this form waits until the settings dialog closes.
         Form_Tanzimat1.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton10_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton10_Click(sender As Object, e As EventArgs) Handles ToolStripButton10.Click
         ClsFunction.ExportToExcelKoli(Me.DataGridView1, "")
     End Sub
 End Class

@@ -112,7 +112,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
 
     End Sub
 
-    Private Sub Form_Budget_Pishnahadi_Daramad_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Budget_Pishnahadi_Daramad_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' flag is False only when this instance inserted its own FrmFlag row. When the form opened
         ' locked, no row was inserted, so none is removed.
         If flag = False Then
@@ -122,7 +122,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
         End If
     End Sub
     Dim flag As Boolean
-    Private Sub Form_Budget_Pishnahadi_Daramad_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_Pishnahadi_Daramad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' This throws if the combo box has no items.
         ComboBox9.SelectedIndex = 0
         LabelX1.Text = ArgaBe

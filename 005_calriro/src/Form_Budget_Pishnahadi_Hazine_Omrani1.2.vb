@@ -257,7 +257,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
     End Sub
 #End Region
 
-    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Me.Scroll
 
     End Sub
 

@@ -32,7 +32,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
     Private code_amaliat As Integer
     Private code_vahed As Integer
 
-    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only runs when flag is False. The F2 path sets flag back to False, so after F2 the lock
         ' release and the save always run on close.
         If flag = False Then
@@ -50,7 +50,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             End If
         End If
     End Sub
-    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then Me.Close()
         If e.KeyCode = Keys.F4 Then Call sabt_k()
@@ -73,7 +73,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         End If
 
     End Sub
-    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_Pishnahadi_Hazine_Omrani_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' NoeMali 3 is a rural council and 1 is a municipality. The first funding-source choice
         ' and the stored names must both use that council's label.
         If set_narmafzar.NoeMali = 3 Then

@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar
 Partial Public Class Form_Budget_Tafrig
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form_Budget_Tafrig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Budget_Tafrig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Start of the fiscal year in the zero-padded yyyy/mm/dd form that the char(10) date
         ' parameters compare as strings. For example, salmali 1400 gives "1400/01/01".
         TextboxX_fensaro1.Text = salmali & "/01/01"

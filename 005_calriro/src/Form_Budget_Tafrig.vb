@@ -52,7 +52,7 @@ Partial Public Class Form_Budget_Tafrig
     ''' Escape closes the screen. F6 and F7 both print and differ only in the layout code they set
     ''' first.
     ''' </summary>
-    Private Sub Form_Budget_Tafrig_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Budget_Tafrig_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
 

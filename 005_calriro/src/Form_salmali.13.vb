@@ -5,7 +5,7 @@ Imports DevComponents.DotNetBar
 Partial Public Class Form_salmali
     Inherits System.Windows.Forms.Form
 
-    Private Sub آپدیتوابستهسالقبلToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub آپدیتوابستهسالقبلToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles آپدیتوابستهسالقبلToolStripMenuItem.Click
 
         ' Val gives 0 for empty or non-numeric text, so nothing is copied without a numeric year.
         If Val(TextBoxX1.Text) = 0 Then Exit Sub

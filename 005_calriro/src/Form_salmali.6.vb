@@ -27,7 +27,7 @@ Partial Public Class Form_salmali
     ''' ذخیره  کردن اطلاعات
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         ' When checked, all years are saved together and single-year sabt is skipped. alldeh is
         ' reset only on the single-year path.
         If CheckBox1.Checked Then

@@ -9,12 +9,12 @@ Partial Public Class Form_salmali
     Friend WithEvents TextBoxX2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextBoxX3 As calriro.fensaroTexbox.TextboxX_fensaro
 
-    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
 
 
     End Sub
 
-    Private Sub TextBoxX1_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBoxX1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBoxX1.TextChanged
         Dim dt As DataTable
 
         dt = objDbfunctions.FunQry("SELECT * FROM sal_mali  where code=" & Val(TextBoxX1.Text) & " and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
