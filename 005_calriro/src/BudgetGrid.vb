@@ -115,9 +115,16 @@ Friend Module BudgetGrid
     Public Sub LockCells(ByVal dg As DataGridView, ByVal sabt As Boolean, ByVal ParamArray cols() As Integer)
         Try
             If dg.CurrentRow Is Nothing Then Exit Sub
-            For Each c As DataGridViewCell In dg.CurrentRow.Cells
-                c.ReadOnly = sabt OrElse Array.IndexOf(cols, c.ColumnIndex) < 0
-            Next
+            dg.CurrentRow.ReadOnly = sabt
+            If Not sabt Then
+                For Each c As DataGridViewCell In dg.CurrentRow.Cells
+                    Try
+                        ' A column the designer made read-only stays so.
+                        c.ReadOnly = Array.IndexOf(cols, c.ColumnIndex) < 0
+                    Catch ex As Exception
+                    End Try
+                Next
+            End If
             dg.Rows(dg.Rows.Count - 1).ReadOnly = True
         Catch ex As Exception
         End Try
