@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Daftare_Vabaste1
     Inherits System.Windows.Forms.Form
 

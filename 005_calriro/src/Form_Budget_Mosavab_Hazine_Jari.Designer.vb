@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Budget_Mosavab_Hazine_Jari
     Inherits System.Windows.Forms.Form
 

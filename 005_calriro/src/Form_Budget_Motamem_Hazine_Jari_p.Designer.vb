@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Budget_Motamem_Hazine_Jari_p
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Budget_Pishnahadi_Daramad11shora
     Inherits System.Windows.Forms.Form
 

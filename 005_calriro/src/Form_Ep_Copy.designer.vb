@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Ep_Copy
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Ep_Taviz_Cod_V2
     Inherits System.Windows.Forms.Form
 

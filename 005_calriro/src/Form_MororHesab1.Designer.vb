@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_MororHesab1
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_entakhab_hasab_daryaft1
     Inherits System.Windows.Forms.Form
 

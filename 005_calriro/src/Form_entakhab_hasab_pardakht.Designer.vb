@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_entakhab_hasab_pardakht
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_search_sanad_kol
     Inherits System.Windows.Forms.Form
 

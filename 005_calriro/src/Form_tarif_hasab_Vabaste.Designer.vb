@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_tarif_hasab_Vabaste
     Inherits System.Windows.Forms.Form
 

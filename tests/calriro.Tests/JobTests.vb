@@ -1,0 +1,204 @@
+Imports calriro
+
+' calriro's jobs through its own forms and routines, signed in as Fensaro leaves it (SignedIn).
+Public Class JobTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+    ' --- start ---
+
+    <Fact>
+    Public Sub MainWindowOpensOnTheCurrentFiscalYear()
+        Dim y As Integer = ThisShamsiYear
+        Exec("delete from sal_mali where code=9002 and code_dy='0'")
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (9002,N'سال جاری',@s,@p,'0','0','0','0','0')", args:={"@s", y & "/01/01", "@p", y & "/12/29"})
+        Exec("delete from FrmFlag where CodeKarbar=1", sys:=True)
+        Dim f As New Form_Main_mali_a1
+        f.Tag = Fensaro.set_data.con.ConnectionString
+        Try
+            AnsweringYes(Sub()
+                             f.Show()
+                             Application.DoEvents()
+                         End Sub)
+            Assert.True(f.Visible)
+            Assert.Equal(9002, set_data.id_salmali)
+            Assert.Equal(1, Query("select * from FrmFlag where CodeKarbar=1 and FrmName='FormMali'", sys:=True).Rows.Count)
+        Finally
+            f.Close()
+            f.Dispose()
+            set_data.id_salmali = Year
+            set_data.salmali = Sal
+            Exec("delete from sal_mali where code=9002 and code_dy='0'")
+        End Try
+    End Sub
+
+    ' --- setup ---
+
+    <Fact>
+    Public Sub FiscalYearIsCreated()
+        Exec("delete from sal_mali where code=9003 and code_dy='0'")
+        Dim f As New Form_salmali
+        For Each c As String In {"code_a", "code_sh", "code_b", "code_da", "code_dy"}
+            SetMember(f, c, "0")
+        Next
+        Ctl(Of Control)(f, "TextBoxX1").Text = "9003"
+        Ctl(Of Control)(f, "TextBoxX2").Text = "سال آزمایشی"
+        Ctl(Of Control)(f, "TextBoxX3").Text = "1390/01/01"
+        Ctl(Of Control)(f, "TextBoxX4").Text = "1390/12/29"
+        Dim seen = AnsweringYes(Sub() f.sabt())
+        Try
+            Dim row = Query("select name,shoro,payan from sal_mali where code=9003 and code_dy='0'")
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal("1390/12/29", row.Rows(0)("payan").ToString().Trim())
+        Finally
+            Exec("delete from sal_mali where code=9003 and code_dy='0'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GeneralAccountIsAddedToTheChart()
+        Exec("delete from kol_hasab where salmali=@y and code_g=1 and code_k=77 and code_dy='0'", args:={"@y", Year})
+        Dim f As New Form_tarif_hasab
+        SetMember(f, "code_g", 1)
+        Ctl(Of Control)(f, "TextBoxX1").Text = "77"
+        Ctl(Of Control)(f, "TextBoxX2").Text = "صندوق آزمایشی"
+        Ctl(Of Control)(f, "TextBoxX3").Text = "دارایی ها"
+        Dim seen = AnsweringYes(Sub() Invoke(f, "sabt_k"))
+        Dim row = Query("select name_k from kol_hasab where salmali=@y and code_g=1 and code_k=77 and code_dy='0'", args:={"@y", Year})
+        Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
+        Assert.Equal("صندوق آزمایشی", row.Rows(0)(0).ToString().Trim())
+    End Sub
+
+    ' A village (NoeMali 3, as Fensaro's VorodMali opens the module) gets a year only within the
+    ' coding licence the company database holds (sharcat); with none, the year is refused.
+    <Fact>
+    Public Sub VillageYearIsRefusedWithoutACodingLicence()
+        Exec("delete from sal_mali where code=9004 and code_dy='0'")
+        Exec("delete from sharcat")
+        set_narmafzar.NoeMali = 3
+        Dim f As New Form_salmali
+        For Each c As String In {"code_a", "code_sh", "code_b", "code_da", "code_dy"}
+            SetMember(f, c, "0")
+        Next
+        Ctl(Of Control)(f, "TextBoxX1").Text = "9004"
+        Ctl(Of Control)(f, "TextBoxX2").Text = "سال دهیاری"
+        Ctl(Of Control)(f, "TextBoxX3").Text = "1391/01/01"
+        Ctl(Of Control)(f, "TextBoxX4").Text = "1391/12/29"
+        Try
+            Dim seen = AnsweringYes(Sub() f.sabt())
+            Assert.Equal(0, Query("select * from sal_mali where code=9004 and code_dy='0'").Rows.Count)
+            Assert.Contains(seen, Function(m) m.Contains("بیشتر از حد مجاز"))
+        Finally
+            set_narmafzar.NoeMali = 2
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingIsSavedWhenItsBoxIsClicked()
+        Exec("delete from samat where code_dy='0'")
+        Exec("insert into samat (new_sanad,kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,0,'0','0','0','0','0')")
+        Dim f As New Form_Tanzimat1
+        Ctl(Of CheckBox)(f, "CheckBox2").Checked = True
+        Invoke(f, "CheckBox2_Click", f, EventArgs.Empty)
+        Assert.True(CBool(Query("select new_sanad from samat where code_dy='0'").Rows(0)(0)))
+    End Sub
+
+    ' --- vouchers ---
+
+    <Fact>
+    Public Sub BalancedVouchersArePostedTogether()
+        Exec("delete from samat where code_dy='0'")
+        Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+        SeedVoucher(501, 1000)
+        Dim f As New Form_sabt_asnad_koli
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of Control)(f, "TextBox1").Text = "501"
+        Ctl(Of Control)(f, "TextBox2").Text = "501"
+        Invoke(f, "data_show")
+        Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+        Assert.Equal(1, grid.Rows.Count)
+        grid.Rows(0).Cells(2).Value = True
+        Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+        f.Close()
+        Assert.True(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=501 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
+    End Sub
+
+    <Fact>
+    Public Sub PostedVoucherIsUnposted()
+        SeedVoucher(502, 2000, posted:=True)
+        Dim f As New Form_bargash_sabt_asnad
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of RadioButton)(f, "RadioButton1").Checked = True
+        Ctl(Of Control)(f, "TextBox1").Text = "502"
+        Ctl(Of Control)(f, "TextBox2").Text = "502"
+        Invoke(f, "data_show")
+        Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+        Assert.Equal(1, grid.Rows.Count)
+        grid.Rows(0).Cells(2).Value = True
+        Dim seen = AnsweringYes(Sub() Invoke(f, "b_sabt"))
+        f.Close()
+        Assert.False(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=502 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
+    End Sub
+
+    ' --- treasury ---
+
+    ' Typing the cash amount of a new receipt (t13) makes its header, numbered after the last one.
+    <Fact>
+    Public Sub ReceiptHeaderIsMadeWhenTheCashAmountIsTyped()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Dim f As New Form_Kh_Daryaft2
+        For Each kv In {({"t2", "1403/02/01"}), ({"t15", "عوارض"}), ({"t17", "1,250,000"}), ({"t13", "1,250,000"}), ({"t22", "0"})}
+            Ctl(Of Control)(f, kv(0)).Text = kv(1)
+        Next
+        Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
+        Dim row = Query("select code_d,mablag_nagd,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Assert.Equal(1, row.Rows.Count)
+        Assert.Equal(1, CInt(row.Rows(0)("code_d")))
+        Assert.Equal(1250000D, CDec(row.Rows(0)("mablag_nagd")))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentHeaderIsMadeWhenTheCashAmountIsTyped()
+        Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Dim f As New Form_Kh_Pardakht1
+        For Each kv In {({"t2", "1403/02/01"}), ({"t15", "خرید لوازم"}), ({"t17", "400000"}), ({"t13", "400000"})}
+            Ctl(Of Control)(f, kv(0)).Text = kv(1)
+        Next
+        Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
+        Dim row = Query("select mablag_nagd,sharh from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Assert.Equal(1, row.Rows.Count)
+        Assert.Equal(400000D, CDec(row.Rows(0)("mablag_nagd")))
+        Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
+    End Sub
+
+    ' --- books and reports ---
+
+    <Fact>
+    Public Sub TrialBalanceOfGeneralAccountsBalances()
+        SeedChart()
+        SeedVoucher(503, 3000, posted:=True)
+        Dim filter As Form = DefaultForm("Form_Taraze_Kol")
+        filter.Show()
+        Application.DoEvents()
+        Try
+            Ctl(Of RadioButton)(filter, "RadioButton1").Checked = True
+            Ctl(Of Control)(filter, "TextBox1").Text = "503"
+            Ctl(Of Control)(filter, "TextBox2").Text = "503"
+            Ctl(Of ComboBox)(filter, "ComboBox2").SelectedIndex = 3
+            Dim show As New Form_Show_Taraz2
+            show.Show()
+            Application.DoEvents()
+            show.db_show()
+            Dim t = CType(Ctl(Of DataGridView)(show, "DataGridView1").DataSource, DataTable)
+            Assert.Equal({"101", "301"}, t.Rows.Cast(Of DataRow).Select(Function(r) r("code_hk").ToString().Trim()).ToArray())
+            Assert.Equal("3000", Ctl(Of Control)(show, "TextBoxX7").Text)
+            Assert.Equal("3000", Ctl(Of Control)(show, "TextBoxX2").Text)
+            show.Close()
+        Finally
+            filter.Hide()
+        End Try
+    End Sub
+End Class
