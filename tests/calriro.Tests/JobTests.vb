@@ -17,12 +17,9 @@ Public Class JobTests
         Dim f As New Form_Main_mali_a1
         f.Tag = Fensaro.set_data.con.ConnectionString
         Try
-            AnsweringYes(Sub()
-                             f.Show()
-                             Application.DoEvents()
-                         End Sub)
+            Dim seen = AnsweringYes(Sub() Showing(f))
             Assert.True(f.Visible)
-            Assert.Equal(9002, set_data.id_salmali)
+            Assert.True(9002 = set_data.id_salmali, set_data.id_salmali & " " & modPublic.dRemoteDate.ToString() & " " & String.Join(" / ", seen))
             Assert.Equal(1, Query("select * from FrmFlag where CodeKarbar=1 and FrmName='FormMali'", sys:=True).Rows.Count)
         Finally
             f.Close()
@@ -112,8 +109,7 @@ Public Class JobTests
         Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
         SeedVoucher(501, 1000)
         Dim f As New Form_sabt_asnad_koli
-        f.Show()
-        Application.DoEvents()
+        Showing(f)
         Ctl(Of Control)(f, "TextBox1").Text = "501"
         Ctl(Of Control)(f, "TextBox2").Text = "501"
         Invoke(f, "data_show")
@@ -129,8 +125,7 @@ Public Class JobTests
     Public Sub PostedVoucherIsUnposted()
         SeedVoucher(502, 2000, posted:=True)
         Dim f As New Form_bargash_sabt_asnad
-        f.Show()
-        Application.DoEvents()
+        Showing(f)
         Ctl(Of RadioButton)(f, "RadioButton1").Checked = True
         Ctl(Of Control)(f, "TextBox1").Text = "502"
         Ctl(Of Control)(f, "TextBox2").Text = "502"
@@ -150,6 +145,7 @@ Public Class JobTests
     Public Sub ReceiptHeaderIsMadeWhenTheCashAmountIsTyped()
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
         Dim f As New Form_Kh_Daryaft2
+        Ctl(Of CheckBox)(f, "ch1").Checked = True
         For Each kv In {({"t2", "1403/02/01"}), ({"t15", "عوارض"}), ({"t17", "1,250,000"}), ({"t13", "1,250,000"}), ({"t22", "0"})}
             Ctl(Of Control)(f, kv(0)).Text = kv(1)
         Next
@@ -157,7 +153,7 @@ Public Class JobTests
         Dim row = Query("select code_d,mablag_nagd,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
         Assert.Equal(1, row.Rows.Count)
         Assert.Equal(1, CInt(row.Rows(0)("code_d")))
-        Assert.Equal(1250000D, CDec(row.Rows(0)("mablag_nagd")))
+        Assert.True(1250000D = CDec(row.Rows(0)("mablag_nagd")), Ctl(Of Control)(f, "t13").Text & "|" & Query("select count(*) from daryaft1_show where salmali=9001").Rows(0)(0).ToString() & "|" & Query("select count(*) from FrmFlagShow", sys:=True).Rows(0)(0).ToString())
     End Sub
 
     <Fact>
@@ -181,21 +177,19 @@ Public Class JobTests
         SeedChart()
         SeedVoucher(503, 3000, posted:=True)
         Dim filter As Form = DefaultForm("Form_Taraze_Kol")
-        filter.Show()
-        Application.DoEvents()
+        Showing(filter)
         Try
             Ctl(Of RadioButton)(filter, "RadioButton1").Checked = True
             Ctl(Of Control)(filter, "TextBox1").Text = "503"
             Ctl(Of Control)(filter, "TextBox2").Text = "503"
             Ctl(Of ComboBox)(filter, "ComboBox2").SelectedIndex = 3
             Dim show As New Form_Show_Taraz2
-            show.Show()
-            Application.DoEvents()
+            Showing(show)
             show.db_show()
             Dim t = CType(Ctl(Of DataGridView)(show, "DataGridView1").DataSource, DataTable)
             Assert.Equal({"101", "301"}, t.Rows.Cast(Of DataRow).Select(Function(r) r("code_hk").ToString().Trim()).ToArray())
-            Assert.Equal("3000", Ctl(Of Control)(show, "TextBoxX7").Text)
-            Assert.Equal("3000", Ctl(Of Control)(show, "TextBoxX2").Text)
+            Assert.Equal("3,000", Ctl(Of Control)(show, "TextBoxX7").Text)
+            Assert.Equal("3,000", Ctl(Of Control)(show, "TextBoxX2").Text)
             show.Close()
         Finally
             filter.Hide()

@@ -36,7 +36,6 @@ Module SignedIn
                 Return Nothing
             End Function
         Open(bin)
-        fensaro.GridBinding.Install()
         Started = True
     End Sub
 
@@ -51,7 +50,7 @@ Module SignedIn
         set_data.buffer = bin
         set_data.DatabaseName = "FensaroCompany"
         set_data.code = "1"
-        set_data.ramz = New Encrypt().EncryptText("1", "alid")
+        set_data.ramz = Encrypt.EncryptText("1", "alid")
         set_data.name_karbar = "کاربر : test"
         set_data.code_a = "0" : set_data.code_sh = "0" : set_data.code_b = "0" : set_data.code_da = "0" : set_data.code_dy = "0"
         set_data.id_salmali = Year
@@ -60,6 +59,7 @@ Module SignedIn
         Dim cols As String = String.Join(",", Enumerable.Range(1, 36).Select(Function(i) "a" & i))
         Exec("insert into Vorod_mali (code,name,ramze," & cols & ") values (1,N'test',@r," & String.Join(",", Enumerable.Repeat("1", 36)) & ")", sys:=True, args:={"@r", set_data.ramz})
         set_data.dtab = Query("select * from Vorod_mali where code=1", sys:=True)
+        fensaro.GridBinding.Install()
     End Sub
 
     Function Query(sql As String, Optional sys As Boolean = False, Optional args As Object() = Nothing) As DataTable
@@ -110,6 +110,13 @@ Module SignedIn
         Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
     End Function
 
+    ''' <summary>Shows the form and lets the message loop go idle once, as after a person opens it.</summary>
+    Sub Showing(f As Form)
+        f.Show()
+        Application.DoEvents()
+        Application.RaiseIdle(EventArgs.Empty)
+    End Sub
+
     Function Ctl(Of T As Control)(f As Form, name As String) As T
         Dim p = f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase)
         If p IsNot Nothing Then Return CType(p.GetValue(f), T)
@@ -135,7 +142,9 @@ Module SignedIn
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub(s, e)
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                       seen.Add(f.GetType().Name & ":" & String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                       ' Mono's message box keeps its text in a field rather than a label.
+                                       Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                       seen.Add(f.GetType().Name & ":" & If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
                                        f.DialogResult = DialogResult.Yes
                                    Next
                                End Sub
