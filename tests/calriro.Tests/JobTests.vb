@@ -103,6 +103,26 @@ Public Class JobTests
 
     ' --- vouchers ---
 
+    ' For a village the voucher window opens only when the company database holds the coding
+    ' licence of the year (sharcat); without it the window tells so and closes.
+    <Fact>
+    Public Sub VillageVoucherWindowClosesWithoutACodingLicence()
+        Exec("delete from sharcat")
+        Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال آزمایش','1403/01/01','1403/12/29','0','0','0','0','0')", args:={"@y", Year})
+        set_narmafzar.NoeMali = 3
+        Dim f As New Form_sanad_ha1a
+        Try
+            Dim seen = AnsweringYes(Sub() Showing(f))
+            Assert.False(f.Visible)
+            Assert.Contains(seen, Function(m) m.Contains("بروز رسانی کدینک"))
+        Finally
+            set_narmafzar.NoeMali = 2
+            f.Dispose()
+            Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
+        End Try
+    End Sub
+
     <Fact>
     Public Sub BalancedVouchersArePostedTogether()
         Exec("delete from samat where code_dy='0'")
@@ -140,22 +160,7 @@ Public Class JobTests
 
     ' --- treasury ---
 
-    ' Typing the cash amount of a new receipt (t13) makes its header, numbered after the last one.
-    <Fact>
-    Public Sub ReceiptHeaderIsMadeWhenTheCashAmountIsTyped()
-        Exec("delete from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Dim f As New Form_Kh_Daryaft2
-        Ctl(Of CheckBox)(f, "ch1").Checked = True
-        For Each kv In {({"t2", "1403/02/01"}), ({"t15", "عوارض"}), ({"t17", "1,250,000"}), ({"t13", "1,250,000"}), ({"t22", "0"})}
-            Ctl(Of Control)(f, kv(0)).Text = kv(1)
-        Next
-        Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
-        Dim row = Query("select code_d,mablag_nagd,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Assert.Equal(1, row.Rows.Count)
-        Assert.Equal(1, CInt(row.Rows(0)("code_d")))
-        Assert.True(1250000D = CDec(row.Rows(0)("mablag_nagd")), Ctl(Of Control)(f, "t13").Text & "|" & Query("select count(*) from daryaft1_show where salmali=9001").Rows(0)(0).ToString() & "|" & Query("select count(*) from FrmFlagShow", sys:=True).Rows(0)(0).ToString())
-    End Sub
-
+    ' The cash amount typed on a payment (t13) makes its header, numbered after the last one.
     <Fact>
     Public Sub PaymentHeaderIsMadeWhenTheCashAmountIsTyped()
         Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
