@@ -35,7 +35,7 @@ Partial Public Class Form_Daftare_Vabaste1
             TextBox2.Text = objDbfunctions.FunQry("select max(" & f & ") from sanad1 where   salmali='" & id_salmali & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.Int16)
         Catch ex As Exception
         End Try
-        Me.ActiveControl = TextBox1
+        TextBox1.Focus()
         TextBox1.SelectAll()
     End Sub
 
@@ -53,7 +53,7 @@ Partial Public Class Form_Daftare_Vabaste1
             TextBox4.Text = objDbfunctions.FunQry("select max (date_s) from sanad1 where   salmali='" & id_salmali & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.Int16)
         Catch ex As Exception
         End Try
-        Me.ActiveControl = TextBox3
+        TextBox3.Focus()
         TextBox3.SelectAll()
     End Sub
 
