@@ -67,6 +67,20 @@ Public Class JobTests
         Assert.Equal("صندوق آزمایشی", row.Rows(0)(0).ToString().Trim())
     End Sub
 
+    ' Groups 10 to 12 (the off-balance groups) take no general accounts.
+    <Fact>
+    Public Sub GeneralAccountIsRefusedInAnOffBalanceGroup()
+        Exec("delete from kol_hasab where salmali=@y and code_g=11 and code_dy='0'", args:={"@y", Year})
+        Dim f As New Form_tarif_hasab
+        SetMember(f, "code_g", 11)
+        Ctl(Of Control)(f, "TextBoxX1").Text = "5"
+        Ctl(Of Control)(f, "TextBoxX2").Text = "انتظامی"
+        Ctl(Of Control)(f, "TextBoxX3").Text = "حساب های انتظامی"
+        Dim seen = AnsweringYes(Sub() Invoke(f, "sabt_k"))
+        Assert.Equal(0, Query("select * from kol_hasab where salmali=@y and code_g=11 and code_dy='0'", args:={"@y", Year}).Rows.Count)
+        Assert.Contains(seen, Function(m) m.Contains("حساب کل قابل تعریف نمی باشد"))
+    End Sub
+
     ' A village (NoeMali 3, as Fensaro's VorodMali opens the module) gets a year only within the
     ' coding licence the company database holds (sharcat); with none, the year is refused.
     <Fact>
