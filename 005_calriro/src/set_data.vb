@@ -21,7 +21,18 @@ Partial Public Class set_data
     ''' </summary>
     Public Shared conmali As New SqlClient.SqlConnection
     Public Shared NameSalmali As String = ""
-    Public Shared id_salmali As Integer
+    ''' <summary>
+    ''' The chosen fiscal year. The module's files that import Fensaro read it as Fensaro's
+    ''' set_data.id_salmali, so both names hold the one value.
+    ''' </summary>
+    Public Shared Property id_salmali As Integer
+        Get
+            Return Fensaro.set_data.id_salmali
+        End Get
+        Set(ByVal value As Integer)
+            Fensaro.set_data.id_salmali = value
+        End Set
+    End Property
     Public Shared date_roze As String
     Public Shared buffer As String
     Public Shared code As String
