@@ -1,0 +1,71 @@
+Imports mivirel
+
+' The base definitions of the year: warehouses and units of measure, through their own forms.
+Public Class DefinitionTests
+
+    <Fact>
+    Public Sub WarehouseIsDefinedForTheYearAndRenamedUnderItsCode()
+        Connect()
+        Sql("delete from anbar where salmali=@p0", CInt(Year))
+        Dim f As New Form_tarif_anbar_a1
+        Try
+            Run(f, "ne")
+            Assert.Equal("1", Txt(f, "TextBox1"))
+            SetText(f, "TextBox2", "انبار مرکزی")
+            Run(f, "Button1_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("2", Txt(f, "TextBox1"))
+            SetText(f, "TextBox1", "1")
+            SetText(f, "TextBox2", "انبار اصلی")
+            Run(f, "sabt")
+            Assert.Equal(1, CInt(Sql("select count(*) from anbar where salmali=@p0", CInt(Year))))
+            Assert.Equal("انبار اصلی", Sql("select name from anbar where salmali=@p0 and code=1", CInt(Year)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseNamedByADocumentIsNotDeleted()
+        Connect()
+        Sql("delete from anbar where salmali=@p0", CInt(Year))
+        Sql("delete from g_anbar1 where salmali=@p0 and code_a='5'", CInt(Year))
+        Sql("insert into anbar (name, code, salmali) values (@p0, 5, @p1)", "انبار", CInt(Year))
+        Sql("insert into g_anbar1 (salmali, code_g, code_a, noe) values (@p0, 1, '5', 'a')", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Dim f As New Form_tarif_anbar_a1
+        Try
+            SetText(f, "TextBox1", "5")
+            Run(f, "del")
+            Assert.Equal(1, CInt(Sql("select count(*) from anbar where salmali=@p0 and code=5", CInt(Year))))
+            Assert.Contains(seen, Function(s) s.Contains("این انبار در اسناد استفاده شده است"))
+        Finally
+            t.Stop()
+            f.Dispose()
+            Sql("delete from g_anbar1 where salmali=@p0 and code_a='5'", CInt(Year))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnitOfMeasureIsAddedOnceAndKeptWhileGoodsUseIt()
+        Connect()
+        Sql("delete from vahed_kala where salmali=@p0", CInt(Year))
+        Sql("delete from kala where salmali=@p0", CInt(Year))
+        Sql("insert into kala (code1, code2, name2, vahad, salmali) values ('1', '1', @p0, @p1, @p2)", "آجر", "عدد", CInt(Year))
+        Dim t = Answer()
+        Dim f As New Form_vahad_kala_a
+        Try
+            SetText(f, "TextBox1", "عدد")
+            Run(f, "sabt")
+            SetText(f, "TextBox1", "عدد")
+            Run(f, "Button1_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(1, CInt(Sql("select count(*) from vahed_kala where salmali=@p0 and name=@p1", CInt(Year), "عدد")))
+            SetText(f, "TextBox1", "عدد")
+            Run(f, "del")
+            Assert.Equal(1, CInt(Sql("select count(*) from vahed_kala where salmali=@p0", CInt(Year))))
+        Finally
+            t.Stop()
+            f.Dispose()
+        End Try
+    End Sub
+End Class

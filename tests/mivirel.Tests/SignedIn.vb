@@ -1,0 +1,106 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What mivirel holds once its start's licence check has passed: the sign-in form's connection `con`
+''' open on the warehouse database, as shabake() opens it from setting.ini (this machine), and the start's
+''' upgrade (SetDatabase) run; the company database open in Fensaro.set_data.con. The SQL Server
+''' stand-in is the one the test run starts (127.0.0.1, or MIVIREL_TEST_SERVER).
+''' </summary>
+Module SignedIn
+    ReadOnly Server As String = If(Environment.GetEnvironmentVariable("MIVIREL_TEST_SERVER"), "127.0.0.1")
+    Public Const Year As String = "901"
+
+    ' The program's default form instances (My.Forms), as its own code reaches them.
+    Function DefaultForm(name As String) As Form
+        Dim forms As Object = GetType(mivirel.Form_main).Assembly.GetType("mivirel.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
+    End Function
+
+    Function Member(f As Object, name As String) As Object
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = f.GetType().GetProperty(name, flags)
+        If p IsNot Nothing Then Return p.GetValue(f)
+        Return f.GetType().GetField(name, flags).GetValue(f)
+    End Function
+
+    Sub SetText(f As Object, name As String, text As String)
+        Dim c = Member(f, name)
+        If TypeOf c Is ToolStripItem Then CType(c, ToolStripItem).Text = text Else CType(c, Control).Text = text
+    End Sub
+
+    Function Txt(f As Object, name As String) As String
+        Dim c = Member(f, name)
+        If TypeOf c Is ToolStripItem Then Return CType(c, ToolStripItem).Text
+        Return CType(c, Control).Text
+    End Function
+
+    Function Item(f As Object, name As String) As ToolStripItem
+        Return CType(Member(f, name), ToolStripItem)
+    End Function
+
+    Function Run(f As Object, routine As String, ParamArray args As Object()) As Object
+        Return f.GetType().GetMethod(routine, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, If(args.Length = 0, Nothing, args))
+    End Function
+
+    ReadOnly Property Voroda As mivirel.Form_voroda
+        Get
+            Return CType(DefaultForm("Form_voroda"), mivirel.Form_voroda)
+        End Get
+    End Property
+
+    ReadOnly Property Main As mivirel.Form_main
+        Get
+            Return CType(DefaultForm("Form_main"), mivirel.Form_main)
+        End Get
+    End Property
+
+    Sub Connect()
+        Fensaro.set_data.DatabaseNameAnbar = "mivirel"
+        Dim con As SqlConnection = Voroda.con
+        If con.State <> ConnectionState.Open Then
+            con.ConnectionString = "server=" & Server & "; database=mivirel ;user id = fensaro ; password= "
+            con.Open()
+            Voroda.SetDatabase()
+            ' The main window's start-up (its upgrade of the warehouse database), as after sign-in.
+            Dim t = Answer()
+            Try
+                Run(Main, "Form2_Shown", Nothing, EventArgs.Empty)
+            Finally
+                t.Stop()
+            End Try
+        End If
+        If Fensaro.set_data.con.State <> ConnectionState.Open Then
+            Fensaro.set_data.con.ConnectionString = "server=" & Server & "; database=FensaroCompany ;user id = fensaro ; password= "
+            Fensaro.set_data.con.Open()
+        End If
+        ' The fiscal year the main window shows after sign-in.
+        mivirel.modPublic.codesalmali = Year
+        SetText(Main, "TextBox5", Year)
+        SetText(Main, "ToolStripTextBox5", "سال مالی :1402")
+    End Sub
+
+    ''' <summary>Runs parameterised SQL (@p0, @p1, ...) on the warehouse database.</summary>
+    Function Sql(text As String, ParamArray values As Object()) As Object
+        Dim cmd As New SqlCommand(text, Voroda.con)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd.ExecuteScalar()
+    End Function
+
+    ''' <summary>Answers the program's questions as a person would (Yes, or OK), and notes their texts.</summary>
+    Function Answer(Optional seen As List(Of String) = Nothing) As Timer
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   If seen IsNot Nothing Then seen.Add(String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                   f.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+End Module
