@@ -106,8 +106,8 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         Me.DataGridView1.Columns(5).DataPropertyName = "sh_darkhast"
         Me.DataGridView1.Columns(6).DataPropertyName = "havale_moshatgim"
         Me.DataGridView1.Columns(7).DataPropertyName = "vahad"
-        Me.DataGridView1.Columns(8).DefaultCellStyle.Format = "N" + TadadAshar
-        Me.DataGridView1.Columns(9).DefaultCellStyle.Format = "N" + TadadMablagVahed
+        Me.DataGridView1.Columns(8).DefaultCellStyle.Format = "N" & TadadAshar
+        Me.DataGridView1.Columns(9).DefaultCellStyle.Format = "N" & TadadMablagVahed
         Me.DataGridView1.Columns(8).DataPropertyName = "tadad"
         Me.DataGridView1.Columns(9).DataPropertyName = "mab_v"
         Me.DataGridView1.Columns(10).DataPropertyName = "mab_k"

@@ -68,6 +68,11 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         cmd.ExecuteNonQuery()
     End Sub
 
+    ' TextBox10 holds the header's sabt as loaded (True/False) or as set here (1, 0 or empty).
+    Private Function sabt_shode() As Boolean
+        Return Val(TextBox10.Text) <> 0 OrElse Trim(TextBox10.Text).ToLower = "true"
+    End Function
+
     ''' <summary>Posts the receipt: saves the header, drops empty lines and marks it registered.</summary>
     Private Sub sabt_a()
         If ClsFunction.test_bastan_salmali(Val(Form_main.TextBox5.Text)) = False Then Exit Sub
@@ -75,7 +80,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        If Trim(TextBox10.Text) <> "" Then
+        If sabt_shode() Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -108,7 +113,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        If Trim(TextBox10.Text) = "" Or Trim(TextBox10.Text) = "-1" Then
+        If Not sabt_shode() Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -125,7 +130,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        If Val(TextBox10.Text) <> 0 Then
+        If sabt_shode() Then
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Gabz_Anbar_riyali_amvalSanad1
     Inherits System.Windows.Forms.Form
 

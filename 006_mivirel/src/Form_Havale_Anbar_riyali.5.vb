@@ -14,13 +14,18 @@ Partial Public Class Form_Havale_Anbar_riyali
         Return cmd
     End Function
 
+    ' TextBox9 holds the header's sabt as loaded (True/False) or as set here (1 or empty).
+    Private Function sabt_shode() As Boolean
+        Return Val(TextBox9.Text) <> 0 OrElse Trim(TextBox9.Text).ToLower = "true"
+    End Function
+
     Private Sub baz_shode()
         Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
     End Sub
 
     ''' <summary>Saves the header (date, description, receiver, branch, place, total) of the open, unregistered issue.</summary>
     Private Sub sabt1()
-        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Or Trim(TextBox1.Text) = "" Or Val(TextBox9.Text) <> 0 Then Exit Sub
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Or Trim(TextBox1.Text) = "" Or sabt_shode() Then Exit Sub
         Dim cmd As SqlCommand = havale_cmd(" update havale_a1 set date=@date,sharh=@sharh,masrafkonande=@masrafkonande,shobe=@shobe,mahal=@mahal,sum_k=@sum_k")
         cmd.Parameters.AddWithValue("@date", Trim(TextBox2.Text))
         cmd.Parameters.AddWithValue("@sharh", Trim(TextBox3.Text))
@@ -36,7 +41,7 @@ Partial Public Class Form_Havale_Anbar_riyali
     ''' amount (quantity times unit amount) and brings the issue's totals up to date.
     ''' </summary>
     Private Sub sabt2()
-        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Or Val(TextBox9.Text) <> 0 Then Exit Sub
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Or sabt_shode() Then Exit Sub
         If DataGridView1.CurrentRow Is Nothing OrElse DataGridView1.Columns.Count < 20 Then Exit Sub
         Dim c As DataGridViewCellCollection = DataGridView1.CurrentRow.Cells
         Dim tadad As Double = Val(Replace(c(10).Value & "", ",", ""))
@@ -75,7 +80,7 @@ Partial Public Class Form_Havale_Anbar_riyali
     Private Sub sabt_a()
         If ClsFunction.test_bastan_salmali(CInt(Val(Form_main.TextBox5.Text))) = False Then Exit Sub
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then baz_shode() : Exit Sub
-        If Trim(TextBox9.Text) <> "" Then
+        If sabt_shode() Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -124,7 +129,7 @@ Partial Public Class Form_Havale_Anbar_riyali
     Private Sub b_sabt()
         If ClsFunction.test_bastan_salmali(CInt(Val(Form_main.TextBox5.Text))) = False Then Exit Sub
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then baz_shode() : Exit Sub
-        If Trim(TextBox9.Text) = "" Or Trim(TextBox9.Text) = "-1" Then
+        If Not sabt_shode() Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -139,7 +144,7 @@ Partial Public Class Form_Havale_Anbar_riyali
     ''' <summary>Deletes the open issue, header and lines, while it is not registered.</summary>
     Private Sub del()
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then baz_shode() : Exit Sub
-        If Trim(TextBox9.Text) <> "" Then
+        If sabt_shode() Then
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Havale_Anbar_riyali
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_Havale_Anbar_riyali_amval
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_filter_check_vo_ma
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_gozaresh_factora
     Inherits System.Windows.Forms.Form
 

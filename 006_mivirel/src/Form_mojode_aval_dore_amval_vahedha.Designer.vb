@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form_mojode_aval_dore_amval_vahedha
     Inherits System.Windows.Forms.Form
 

@@ -2,6 +2,10 @@ Imports mivirel
 
 ' The base definitions of the year: warehouses and units of measure, through their own forms.
 Public Class DefinitionTests
+    Shared Sub New()
+        Bin.Hook()
+    End Sub
+
 
     <Fact>
     Public Sub WarehouseIsDefinedForTheYearAndRenamedUnderItsCode()

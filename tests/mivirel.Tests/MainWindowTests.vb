@@ -2,6 +2,10 @@ Imports mivirel
 
 ' The main window's own jobs and the gates its menus rest on.
 Public Class MainWindowTests
+    Shared Sub New()
+        Bin.Hook()
+    End Sub
+
 
     <Fact>
     Public Sub ResettingTheNetworkReleasesTheUsersLocksAndOpenDocuments()

@@ -2,6 +2,10 @@ Imports mivirel
 
 ' The sign-in (Form_voroda, behind its licence check) and the main window it opens.
 Public Class SignInTests
+    Shared Sub New()
+        Bin.Hook()
+    End Sub
+
 
     Private Shared Sub SeedUser(code As Integer, password As String, Optional gabzRiali As String = "True")
         Sql("delete from vorod where code=@p0", code)

@@ -57,7 +57,22 @@ Module SignedIn
         End Get
     End Property
 
+    Private gridsBound As Boolean
+
+    ''' <summary>Shows a form as its menu does, so that its grids bind (GridBinding) and its Shown runs.</summary>
+    Sub Display(f As Form)
+        f.Show()
+        Application.DoEvents()
+        ' The idle moment of the program's message loop, when GridBinding takes up the new form's grids.
+        GetType(Global.fensaro.GridBinding).GetMethod("HookOpenForms", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Nothing, EventArgs.Empty})
+    End Sub
+
     Sub Connect()
+        If Not gridsBound Then
+            ' As the programs do at start (004_fensaro/src/GridBinding.vb).
+            Global.fensaro.GridBinding.Install()
+            gridsBound = True
+        End If
         Fensaro.set_data.DatabaseNameAnbar = "mivirel"
         Dim con As SqlConnection = Voroda.con
         If con.State <> ConnectionState.Open Then
@@ -91,12 +106,22 @@ Module SignedIn
         Return cmd.ExecuteScalar()
     End Function
 
+    ' Mono's MessageBox form draws its text itself and holds it in a field.
+    Private Function MessageText(f As Form) As String
+        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(fld Is Nothing, "", CStr(fld.GetValue(f)))
+    End Function
+
+    Private Function Texts(c As Control) As String
+        Return String.Join("|", c.Controls.Cast(Of Control).Select(Function(x) x.Text & "|" & Texts(x)))
+    End Function
+
     ''' <summary>Answers the program's questions as a person would (Yes, or OK), and notes their texts.</summary>
     Function Answer(Optional seen As List(Of String) = Nothing) As Timer
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   If seen IsNot Nothing Then seen.Add(String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                   If seen IsNot Nothing Then seen.Add(f.Text & "|" & MessageText(f) & "|" & Texts(f))
                                    f.DialogResult = DialogResult.Yes
                                Next
                            End Sub

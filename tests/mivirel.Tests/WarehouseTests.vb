@@ -2,10 +2,16 @@ Imports mivirel
 
 ' Goods receipts and issues, through their own forms and routines, on one warehouse of the year.
 Public Class WarehouseTests
+    Shared Sub New()
+        Bin.Hook()
+    End Sub
+
     Const Anbar As Integer = 91
 
     Private Shared Sub SeedWarehouseAndGoods()
         Connect()
+        ' No documents held open, as after sign-in (it clears the user's locks).
+        Sql("delete from FrmFlag")
         Sql("delete from anbar where code=@p0 and salmali=@p1", Anbar, CInt(Year))
         Sql("insert into anbar (name, code, salmali) values (@p0, @p1, @p2)", "انبار آزمایشی", Anbar, CInt(Year))
         Sql("delete from kala where salmali=@p0", CInt(Year))
@@ -23,8 +29,10 @@ Public Class WarehouseTests
 
     Private Shared Function OpenReceipt(code As Integer) As Form_Gabz_Anbar_riyali1
         Dim f As New Form_Gabz_Anbar_riyali1
+        Display(f)
         SetText(f, "TextBox7", CStr(Anbar))
         SetText(f, "TextBox1", CStr(code))
+        Application.DoEvents()
         Return f
     End Function
 
@@ -33,11 +41,12 @@ Public Class WarehouseTests
         SeedWarehouseAndGoods()
         SeedReceipt(1, 0)
         Dim f = OpenReceipt(1)
-        Dim t = Answer()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
         Try
             Assert.Equal("1", Txt(f, "TextBox22"))
             Run(f, "sabt_a")
-            Assert.True(CBool(Sql("select Sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)))
+            Assert.True(CBool(Sql("select Sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)), String.Join(" / ", seen))
             Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)))
             Assert.Equal("1", Txt(f, "TextBox10"))
         Finally
@@ -86,12 +95,15 @@ Public Class WarehouseTests
         Sql("insert into havale_a1 (salmali, code_h, code_a, Date, falag, sum_k, sharh, noe, Sabt) values (@p0, '1', @p1, '1402/05/02', '0', 0, '', 'a', 0)", CInt(Year), CStr(Anbar))
         Sql("insert into havale_a2 (salmali, code_h, code_a, r, code_k_k, code_m_k, code_h_k, tadad, mab_v, noe) values (@p0, '1', @p1, 1, 1, 1, '1001', 2, 1000, 'a')", CInt(Year), CStr(Anbar))
         Dim f As New Form_Havale_Anbar_riyali
-        SetText(f, "TextBox7", CStr(Anbar))
-        SetText(f, "TextBox1", "1")
-        Dim t = Answer()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
         Try
+            Display(f)
+            SetText(f, "TextBox7", CStr(Anbar))
+            SetText(f, "TextBox1", "1")
+            Application.DoEvents()
             Run(f, "sabt_a")
-            Assert.True(CBool(Sql("select Sabt from havale_a1 where salmali=@p0 and code_a=@p1 and code_h='1'", CInt(Year), CStr(Anbar))))
+            Assert.True(CBool(Sql("select Sabt from havale_a1 where salmali=@p0 and code_a=@p1 and code_h='1'", CInt(Year), CStr(Anbar))), String.Join(" / ", seen))
             Assert.Equal(2000, CInt(Sql("select sum_k from havale_a1 where salmali=@p0 and code_a=@p1 and code_h='1'", CInt(Year), CStr(Anbar))))
         Finally
             t.Stop()
@@ -128,8 +140,10 @@ Public Class WarehouseTests
         Dim f As New Form_anbargardani With {.namedatabase = "anbargardanik"}
         Dim t = Answer()
         Try
+            Display(f)
             SetText(f, "TextBox1", "1")
-            Assert.Equal("4000", Txt(f, "TextBox4"))
+            Application.DoEvents()
+            Assert.Equal("4000", Txt(f, "TextBox4").Replace(",", ""))
             Run(f, "sabt")
             Assert.Equal(1, CInt(Sql("select count(*) from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
             Assert.True(CBool(Sql("select Sabt from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
