@@ -506,10 +506,10 @@ CREATE TABLE [dbo].[entegal_anbar] (
     [name_a2] nvarchar(200) NULL,
     [code_k_g] int NULL DEFAULT ((0)),
     [code_k_k] int NULL DEFAULT ((0)),
+    [Sabt] bit NULL DEFAULT ((0)),
     [falag] char(1) NULL,
     [mablag_v] nvarchar(50) NULL,
-    [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
-    [Sabt] bit NULL DEFAULT ((0))
+    [mablag_k] numeric(18, 0) NULL DEFAULT ((0))
 )
 GO
 

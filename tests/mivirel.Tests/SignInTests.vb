@@ -12,6 +12,8 @@ Public Class SignInTests
         Sql("insert into vorod (name, ramze, code, shercat, sal_mali, anbar, vahed, kala, hasab, tarif_karbar, takhir_ramz, tahia_poshtiban, bazyabi_poshtiban, bazkardan_gofl, gabz_riali, havale_riali, entagal_anbar, gabz_amval, havale_amval, forosh_amval, mojode_aval, kardaks, gozaresh_anbardari, daftar_anbar, daftar_amval, mojode_a_d_a, mojode_a_d_a_v, entagalamval, DarkhastKar, DarKastKharid, DarkhastKala, Flag) " &
             "values (@p0, @p1, @p2, 'True','True','True','True',1,'True','True','True','True','True','True', @p3, 'True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True', 4)",
             "انباردار آزمایشی", Fensaro.Form_tarif_karbar_a.Translate(password), code, gabzRiali)
+        ' Fensaro, which starts mivirel, holds the same user.
+        Fensaro.set_data.IdKarbar = CStr(code)
     End Sub
 
     <Fact>

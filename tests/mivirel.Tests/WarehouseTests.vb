@@ -152,4 +152,34 @@ Public Class WarehouseTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TransferBetweenWarehousesIsRegistered()
+        SeedWarehouseAndGoods()
+        Sql("delete from anbar where code=92 and salmali=@p0", CInt(Year))
+        Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار دوم", CInt(Year))
+        Sql("delete from sal_mali where code=@p0", CInt(Year))
+        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
+        mivirel.modPublic.namesalmali = "سال مالی :1402"
+        ' The signed-in user, with the transfer right the form checks on opening.
+        Sql("delete from vorod where code=904")
+        Sql("insert into vorod (name, code, entagal_anbar) values (@p0, 904, 'True')", "انباردار")
+        Fensaro.set_data.IdKarbar = 904
+        Sql("delete from entegal_anbar where salmali=@p0", CInt(Year))
+        Sql("insert into entegal_anbar (salmali, code, Date, code_a1, code_a2, r, code_k, name_k, vahad, tadad, name_a1, name_a2, code_k_g, code_k_k, falag, mablag_v, mablag_k, Sabt) values (@p0, 1, '1402/05/03', @p1, '92', 1, 1001, @p2, @p3, 1, @p4, @p5, 1, 1, '0', '1000', 1000, 0)", CInt(Year), CStr(Anbar), "سیمان", "کیسه", "انبار آزمایشی", "انبار دوم")
+        Dim f As New Form_entegal_anbar_r1
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Display(f)
+            SetText(f, "TextBox1", "1")
+            Application.DoEvents()
+            Run(f, "sabt")
+            Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        Finally
+            t.Stop()
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
 End Class
