@@ -293,6 +293,42 @@ Partial Public Class PayrollTests
         End Try
     End Sub
 
+    ' An employment decree saved from the decree form's details page, with its years of service.
+    <Fact>
+    Public Sub EmploymentDecreeIsSaved()
+        SignIn()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim hokm As String = "استخدام " & code
+        Query("insert into p_Ev_Anvae_Hokm(olaviat,anvan,noe,zaman,vaziat,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(1,@p0,N'حقوق',N'در ابتدای استخدام',N'مشغول به خدمت',1,0,'0','0','0','0',@p1)", hokm, Scope)
+        Query("insert into p_etlate_persnel(code_p,name_p,family_p,g_fal,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'سارا',N'امینی',0,1,0,'0','0','0','0',@p1)", code, Scope)
+        Query("if not exists(select 1 from p_estekhdam where code_estekhdam=7 and code_dy=@p0) insert into p_estekhdam(code_estekhdam,noe_estekhdam,Sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(7,N'قراردادی',1,0,'0','0','0','0',@p0)", Scope)
+        ' The details page reads the decree form's default instance (My.Forms), as when opened from it.
+        Dim all As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim forms As Object = GetType(F_Frm_Ev_Ahkam).Assembly.GetType("Miritor.My.MyProject").GetProperty("Forms", all).GetValue(Nothing)
+        Dim owner As F_Frm_Ev_Ahkam = CType(forms.GetType().GetProperty("F_Frm_Ev_Ahkam", all).GetValue(forms), F_Frm_Ev_Ahkam)
+        Field(Of ComboBox)(owner, "c1").SelectedIndex = 0
+        owner.new_hokm = True
+        Dim f As New F_Frm_Ev_Ahkam_Moshakhasat
+        Dim t As Timer = Nothing
+        Try
+            f.Show()
+            Application.DoEvents()
+            For Each pair In {({"t1", code}), ({"tt1", hokm}), ({"t5", code}), ({"tt2", "7"}), ({"t7", "قراردادی"}),
+                              ({"tt5", "1402/05/01"}), ({"tt6", "1402/05/01"}), ({"tt7", "1402/05/01"}), ({"tt8", ""}), ({"tsals", "3"})}
+                Field(Of Control)(f, pair(0)).Text = pair(1)
+            Next
+            t = AnswerYes()
+            Run(f, "sabt")
+        Finally
+            If t IsNot Nothing Then t.Stop()
+            f.Close()
+        End Try
+        Dim rows As DataTable = Query("select name_hokm,code_estakhdam,date_ejra,sanavatsal from p_Ev_Ahkam_Moshakhasat where code_p=@p0 and code_dy=@p1", code, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(7, CInt(rows.Rows(0)("code_estakhdam")))
+        Assert.Equal("3", rows.Rows(0)("sanavatsal").ToString().Trim())
+    End Sub
+
     ' --- rules the jobs rest on ---
 
     ' A leaving decree must be a non-pay decree issued at the end of employment; the save stops
