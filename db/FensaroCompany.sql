@@ -3158,27 +3158,29 @@ CREATE TABLE [dbo].[p_M_Mohasebe_EydiSarbarg] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_Hogog] (
-    [sal_moaser] nvarchar(50) NULL,
-    [mah_moaser] nvarchar(50) NULL,
+    -- The calculation bulk-copies its rows by column order, so these first fifteen stand in the
+    -- order G_Frm_M_gozaresh_Hogog_M0A.sabt builds them.
+    [code_estakhdam] int NULL,
     [sal_jari] int NULL,
     [mah_jari] int NULL,
     [code_p] nvarchar(20) NULL,
+    [olaviat] nvarchar(50) NULL,
     [noe_amalkar] nvarchar(50) NULL,
     [name_amalkar] nvarchar(200) NULL,
-    [Formol] nvarchar(3000) NULL,
-    [Mohasebe] nvarchar(3000) NULL,
+    [magdar] numeric(18, 0) NULL,
+    [noe] smallint NULL,
+    [id] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
+    [sal_moaser] nvarchar(50) NULL,
+    [mah_moaser] nvarchar(50) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
     [moavage] nvarchar(50) NULL,
-    [olaviat] nvarchar(50) NULL,
-    [code_estakhdam] int NULL,
-    [noe] smallint NULL,
-    [Sabt] bit NULL,
-    [magdar] numeric(18, 0) NULL,
-    [id] int NULL
+    [Sabt] bit NULL
 )
 GO
 
@@ -3194,20 +3196,21 @@ CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_gozaresh] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_Mohasebe] (
+    -- Bulk-copied by column order from the calculation's table, so in the order it builds.
+    [sal_moaser] int NULL,
+    [mah_moaser] int NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [sal_moaser] int NULL,
-    [mah_moaser] int NULL,
-    [code_p] nvarchar(20) NULL,
-    [Formol] nvarchar(3000) NULL,
-    [Mohasebe] nvarchar(3000) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [name_amalkar] nvarchar(200) NULL,
-    [noe_amalkar] nvarchar(50) NULL,
     [moavage] nvarchar(50) NULL
 )
 GO

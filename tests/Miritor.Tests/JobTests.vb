@@ -301,7 +301,7 @@ Partial Public Class PayrollTests
         Dim hokm As String = "استخدام " & code
         Query("insert into p_Ev_Anvae_Hokm(olaviat,anvan,noe,zaman,vaziat,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(1,@p0,N'حقوق',N'در ابتدای استخدام',N'مشغول به خدمت',1,0,'0','0','0','0',@p1)", hokm, Scope)
         Query("insert into p_etlate_persnel(code_p,name_p,family_p,g_fal,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'سارا',N'امینی',0,1,0,'0','0','0','0',@p1)", code, Scope)
-        Query("if not exists(select 1 from p_estekhdam where code_estekhdam=7 and code_dy=@p0) insert into p_estekhdam(code_estekhdam,noe_estekhdam,Sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(7,N'قراردادی',1,0,'0','0','0','0',@p0)", Scope)
+        Query("if not exists(select 1 from p_estekhdam where code_estekhdam=6 and code_dy=@p0) insert into p_estekhdam(code_estekhdam,noe_estekhdam,Sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(6,N'قراردادی',1,0,'0','0','0','0',@p0)", Scope)
         ' The details page reads the decree form's default instance (My.Forms), as when opened from it.
         Dim all As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         Dim forms As Object = GetType(F_Frm_Ev_Ahkam).Assembly.GetType("Miritor.My.MyProject").GetProperty("Forms", all).GetValue(Nothing)
@@ -313,7 +313,7 @@ Partial Public Class PayrollTests
         Try
             f.Show()
             Application.DoEvents()
-            For Each pair In {({"t1", code}), ({"tt1", hokm}), ({"t5", code}), ({"tt2", "7"}), ({"t7", "قراردادی"}),
+            For Each pair In {({"t1", code}), ({"tt1", hokm}), ({"t5", code}), ({"tt2", "6"}), ({"t7", "قراردادی"}),
                               ({"tt5", "1402/05/01"}), ({"tt6", "1402/05/01"}), ({"tt7", "1402/05/01"}), ({"tt8", ""}), ({"tsals", "3"})}
                 Field(Of Control)(f, pair(0)).Text = pair(1)
             Next
@@ -325,8 +325,44 @@ Partial Public Class PayrollTests
         End Try
         Dim rows As DataTable = Query("select name_hokm,code_estakhdam,date_ejra,sanavatsal from p_Ev_Ahkam_Moshakhasat where code_p=@p0 and code_dy=@p1", code, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
-        Assert.Equal(7, CInt(rows.Rows(0)("code_estakhdam")))
+        Assert.Equal(6, CInt(rows.Rows(0)("code_estakhdam")))
         Assert.Equal("3", rows.Rows(0)("sanavatsal").ToString().Trim())
+    End Sub
+
+    ' The monthly calculation, as the monthly input's save runs it for one person, writes that
+    ' person's pay rows.
+    <Fact>
+    Public Sub PayIsCalculatedForStaffWithADecreeInForce()
+        SignIn()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim hokm As String = "استخدام " & code
+        Query("insert into p_Ev_Anvae_Hokm(olaviat,anvan,noe,zaman,vaziat,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(1,@p0,N'حقوق',N'در ابتدای استخدام',N'مشغول به خدمت',1,0,'0','0','0','0',@p1)", hokm, Scope)
+        Query("insert into p_etlate_persnel(code_p,name_p,family_p,g_fal,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'مریم',N'کریمی',0,1,0,'0','0','0','0',@p1)", code, Scope)
+        Query("insert into p_Ev_Ahkam_Moshakhasat(code_p,sh_hokm,name_hokm,code_estakhdam,date_sodor,date_ejra,date_atabar,Shagel,olaviat,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,@p0,@p2,8,'1402/01/01','1402/01/01','',0,1,1,0,'0','0','0','0',@p1)", code, Scope, hokm)
+        Query("insert into p_Ev_Ahkam_Hogog(code_p,sh_hokm,name_mazaya,mablag,date_ejra,olaviat,Sabt,flag,code_estekhdam,code_a,code_sh,code_b,code_da,code_dy) values(@p0,@p0,N'حقوق پایه',30000000,'1402/01/01','1',1,0,'8','0','0','0','0',@p1)", code, Scope)
+        Query("if not exists(select 1 from Soft_Version where DateH>'') insert into Soft_Version(Version,DateH) values('1403008','1402/01/01')")
+        Query("if not exists(select 1 from p_estekhdam where code_estekhdam=8 and code_dy=@p0) insert into p_estekhdam(code_estekhdam,noe_estekhdam,Sabt,flag,SabtSanad,code_a,code_sh,code_b,code_da,code_dy) values(8,N'قراردادی',1,0,0,'0','0','0','0',@p0)", Scope)
+        Query("if not exists(select 1 from p_av_moarefi_mazaya where name_mazaya=N'حقوق پایه' and code_dy=@p0) insert into p_av_moarefi_mazaya(name_mazaya,noe_mazaya,Sabt,flag,olaviat,parameter,code_a,code_sh,code_b,code_da,code_dy) values(N'حقوق پایه',N'حکمی',1,0,'1','mazaya1','0','0','0','0',@p0)", Scope)
+        Query("if not exists(select 1 from p_av_mazaya_khososiat where name_mazaya=N'حقوق پایه' and code_estekhdam=8 and code_dy=@p0) insert into p_av_mazaya_khososiat(name_mazaya,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,mabnaye_mohasebe,bime,maliat,anbashtgar,entegal,estegrar,moavage_sale_jari,moavage_na_pazir,Sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(N'حقوق پایه',8,1,1402,1,1402,1,N'ماهانه',100,100,0,0,0,0,0,1,0,'0','0','0','0',@p0)", Scope)
+        ' The calculation probes this table with code_dy=-1000, which a text scope breaks once rows exist.
+        Query("delete from p_M_Mohasebe_Hogog_Mohasebe where code_dy=@p0", Scope)
+        Dim all As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim forms As Object = GetType(F_Frm_Ev_Ahkam).Assembly.GetType("Miritor.My.MyProject").GetProperty("Forms", all).GetValue(Nothing)
+        Dim input As Form = CType(forms.GetType().GetProperty("F_Frm_Ev_Etelaate_Mahane2", all).GetValue(forms), Form)
+        Dim calc As G_Frm_M_gozaresh_Hogog_M0A = CType(forms.GetType().GetProperty("G_Frm_M_gozaresh_Hogog_M0A", all).GetValue(forms), G_Frm_M_gozaresh_Hogog_M0A)
+        input.Show()
+        Application.DoEvents()
+        Field(Of Control)(input, "t3").Text = "1402"
+        Field(Of ComboBox)(input, "c1").SelectedIndex = 4
+        Field(Of Control)(input, "t1").Text = "8"
+        calc.frm_lode_aval("1402", "5", 8, code)
+        calc.frm_lode(code, "مریم کریمی", "1402", "5", 8, 1)
+        input.Close()
+        Dim rows As DataTable = Query("select noe_amalkar,name_amalkar,magdar from p_M_Mohasebe_Hogog where code_p=@p0 and code_dy=@p1", code, Scope)
+        ' One row per pay column: the decree's pay element and the totals, net pay among them.
+        Dim names As List(Of String) = rows.Rows.Cast(Of DataRow).Select(Function(r) r("name_amalkar").ToString().Trim()).ToList()
+        Assert.Contains("حقوق پایه", names)
+        Assert.Equal(0D, CDec(rows.Select("noe_amalkar='sum_daryafti'").Single()("magdar")))
     End Sub
 
     ' --- rules the jobs rest on ---
