@@ -2760,7 +2760,14 @@ CREATE TABLE [dbo].[p_Ev_Ahkam_Moshakhasat] (
     [Troz] decimal(5, 2) NULL,
     [NoeEsar] nvarchar(50) NULL,
     [DarsadJanbazi] nvarchar(50) NULL,
-    [code_shogl] nvarchar(50) NULL
+    [code_shogl] nvarchar(50) NULL,
+    -- Sign-in's upgrade adds these only to a company below version 1403008; a new company
+    -- (Soft_Version empty) is stamped 1403008 and never runs it, yet the decree form saves them.
+    [sanavatsal] nvarchar(2) NOT NULL DEFAULT(''),
+    [sanavatmah] nvarchar(2) NOT NULL DEFAULT(''),
+    [sanavatroz] nvarchar(2) NOT NULL DEFAULT(''),
+    [Tabage] nvarchar(2) NOT NULL DEFAULT(''),
+    [ChEstekhdamDaem] bit NULL
 )
 GO
 
@@ -3151,27 +3158,29 @@ CREATE TABLE [dbo].[p_M_Mohasebe_EydiSarbarg] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_Hogog] (
-    [sal_moaser] nvarchar(50) NULL,
-    [mah_moaser] nvarchar(50) NULL,
+    -- The calculation bulk-copies its rows by column order, so these first fifteen stand in the
+    -- order G_Frm_M_gozaresh_Hogog_M0A.sabt builds them.
+    [code_estakhdam] int NULL,
     [sal_jari] int NULL,
     [mah_jari] int NULL,
     [code_p] nvarchar(20) NULL,
+    [olaviat] nvarchar(50) NULL,
     [noe_amalkar] nvarchar(50) NULL,
     [name_amalkar] nvarchar(200) NULL,
-    [Formol] nvarchar(3000) NULL,
-    [Mohasebe] nvarchar(3000) NULL,
+    [magdar] numeric(18, 0) NULL,
+    [noe] smallint NULL,
+    [id] int NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
+    [sal_moaser] nvarchar(50) NULL,
+    [mah_moaser] nvarchar(50) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
     [moavage] nvarchar(50) NULL,
-    [olaviat] nvarchar(50) NULL,
-    [code_estakhdam] int NULL,
-    [noe] smallint NULL,
-    [Sabt] bit NULL,
-    [magdar] numeric(18, 0) NULL,
-    [id] int NULL
+    [Sabt] bit NULL
 )
 GO
 
@@ -3187,20 +3196,21 @@ CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_gozaresh] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_Mohasebe] (
+    -- Bulk-copied by column order from the calculation's table, so in the order it builds.
+    [sal_moaser] int NULL,
+    [mah_moaser] int NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
+    [code_p] nvarchar(20) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [Formol] nvarchar(3000) NULL,
+    [Mohasebe] nvarchar(3000) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [sal_moaser] int NULL,
-    [mah_moaser] int NULL,
-    [code_p] nvarchar(20) NULL,
-    [Formol] nvarchar(3000) NULL,
-    [Mohasebe] nvarchar(3000) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [name_amalkar] nvarchar(200) NULL,
-    [noe_amalkar] nvarchar(50) NULL,
     [moavage] nvarchar(50) NULL
 )
 GO
@@ -5817,9 +5827,7 @@ GO
 CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, NULL AS [bime] , NULL AS [maliyat], NULL AS [azafekarin], NULL AS [mamoriatn], NULL AS [jimen], NULL AS [eidin],NULL AS [mabalg_jozen], p_etlate_persnel.code_mali,NULL AS [PayanKar],NULL AS [PayanKarn] , NULL AS [refahi]    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
 GO
 
--- The code ALTERs this view at start once it has added ChEstekhdamDaem, Tabage, sanavatmah, sanavatroz, sanavatsal; until then
--- those columns read NULL here.
-CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, NULL AS [sanavatsal] , NULL AS [sanavatmah], NULL AS [sanavatroz] ,NULL AS [Tabage],NULL AS [ChEstekhdamDaem],dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
+CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, dbo.p_Ev_Ahkam_Moshakhasat.sanavatsal , dbo.p_Ev_Ahkam_Moshakhasat.sanavatmah, dbo.p_Ev_Ahkam_Moshakhasat.sanavatroz ,dbo.p_Ev_Ahkam_Moshakhasat.Tabage,dbo.p_Ev_Ahkam_Moshakhasat.ChEstekhdamDaem,dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
 GO
 
 -- The code ALTERs this view at start once it has added code; until then
