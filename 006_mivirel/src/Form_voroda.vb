@@ -16,7 +16,11 @@ Public Class Form_voroda
     Declare Function SkinStart Lib "appface.dll" (ByVal SkinFile As String, ByVal nDefWinType As Integer, ByVal CheckSum As String, ByVal nType As Integer, ByVal hInstance As Integer, ByVal nLen As Integer) As Boolean
     Declare Auto Sub SkinRemove Lib "appface.dll" ()
     Private Declare Function GetComputerName Lib "kernel32" Alias "GetComputerNameA" (ByVal lpBuffer As String, ByRef nSize As Integer) As Integer
-    Private Declare Function GetVolumeInformation Lib "Kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Integer, ByRef lpVolumeSerialNumber As Integer, ByRef lpMaximumComponentLength As Integer, ByRef lpFileSystemFlags As Integer, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Integer) As Integer
+    ' kernel32's GetVolumeInformationA, through Fensaro's VolumeSerial, which also answers where
+    ' kernel32 is missing (Mono on Linux: this machine's id).
+    Private Function GetVolumeInformation(ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Integer, ByRef lpVolumeSerialNumber As Integer, ByRef lpMaximumComponentLength As Integer, ByRef lpFileSystemFlags As Integer, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Integer) As Integer
+        Return Fensaro.VolumeSerial.GetVolumeInformation(lpRootPathName, lpVolumeNameBuffer, nVolumeNameSize, lpVolumeSerialNumber, lpMaximumComponentLength, lpFileSystemFlags, lpFileSystemNameBuffer, nFileSystemNameSize)
+    End Function
     Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" Alias "SQLConfigDataSource" (ByVal hwndParent As Int32, ByVal ByValfRequest As Int32, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Int32
 
     Public demo As Boolean = False
