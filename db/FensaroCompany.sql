@@ -5543,13 +5543,16 @@ CREATE TABLE [dbo].[daryaftmaliprint] (
 )
 GO
 
+-- code_v1/code_v2: a dependent group and subgroup the user may not see (the ledgers filter on them).
 CREATE TABLE [dbo].[DatstrasiHesab] (
     [code_k] int NULL,
     [IdKarbar] int NULL,
     [code_g] int NULL,
     [code_m] int NULL,
     [code_t] int NULL,
-    [code_t2] int NULL
+    [code_t2] int NULL,
+    [code_v1] int NULL,
+    [code_v2] int NULL
 )
 GO
 

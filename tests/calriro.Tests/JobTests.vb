@@ -172,6 +172,39 @@ Public Class JobTests
         Assert.False(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=502 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
     End Sub
 
+    ' Lines typed into the voucher window are saved (sabt2), and Save (sabt) writes the header and posts it.
+    <Fact>
+    Public Sub VoucherLinesAreSavedAndTheVoucherPosted()
+        SeedChart()
+        SeedVoucher(504, 0)
+        Exec("delete from samat where code_dy='0'")
+        Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+        Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال آزمایش','1403/01/01','1403/12/29','0','0','0','0','0')", args:={"@y", Year})
+        Dim f As New Form_sanad_ha1a
+        Try
+            Dim opened = AnsweringYes(Sub() Showing(f))
+            opened.Add(f.Visible.ToString())
+            opened.AddRange(AnsweringYes(Sub() Ctl(Of Control)(f, "TextBox1").Text = "504"))
+            Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+            Assert.True(grid.Rows.Count = 2, f.Visible & " " & String.Join(" / ", opened))
+            For r As Integer = 0 To 1
+                grid.CurrentCell = grid.Rows(r).Cells(5 + r)
+                grid.Rows(r).Cells(5 + r).Value = 7000D
+                Invoke(f, "sabt2")
+            Next
+            Invoke(f, "db_show")
+            Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+            Dim h = Query("select sabt_m,sum_bad,sum_bas from sanad1 where salmali=@y and code_s=504 and code_dy='0'", args:={"@y", Year})
+            Assert.True(CBool(h.Rows(0)("sabt_m")), String.Join(" / ", seen))
+            Assert.Equal({7000D, 7000D}, {CDec(h.Rows(0)("sum_bad")), CDec(h.Rows(0)("sum_bas"))})
+            Assert.Equal({7000D, 7000D}, Query("select sum(mab_bad),sum(mab_bas) from sanad2 where salmali=@y and code_s=504 and code_dy='0'", args:={"@y", Year}).Rows(0).ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
     ' --- treasury ---
 
     ' The cash amount typed on a payment (t13) makes its header, numbered after the last one.
@@ -210,6 +243,30 @@ Public Class JobTests
             Assert.Equal("3,000", Ctl(Of Control)(show, "TextBoxX7").Text)
             Assert.Equal("3,000", Ctl(Of Control)(show, "TextBoxX2").Text)
             show.Close()
+        Finally
+            filter.Hide()
+        End Try
+    End Sub
+    ' The general ledger of cash (1-1) lists the posted voucher's debit line.
+    <Fact>
+    Public Sub GeneralLedgerListsAPostedVouchersLine()
+        SeedChart()
+        SeedVoucher(505, 5000, posted:=True)
+        Dim filter As Form = DefaultForm("Form_Daftare_Kol11")
+        Showing(filter)
+        Try
+            SetMember(filter, "g", 1)
+            SetMember(filter, "k", 1)
+            Ctl(Of Control)(filter, "TextBox5").Text = "101"
+            Ctl(Of Control)(filter, "TextBox6").Text = "صندوق"
+            Ctl(Of Control)(filter, "TextBox1").Text = "505"
+            Ctl(Of Control)(filter, "TextBox2").Text = "505"
+            Dim show As Form = DefaultForm("Form_Show_Dafater")
+            Showing(show)
+            Invoke(show, "db_show")
+            Dim t = CType(Ctl(Of DataGridView)(show, "DataGridView1").DataSource, DataTable)
+            show.Hide()
+            Assert.Equal({"505:5000"}, t.Rows.Cast(Of DataRow).Select(Function(r) r("code_s").ToString().Trim() & ":" & CDec(r("mab_bad")).ToString("0")).ToArray())
         Finally
             filter.Hide()
         End Try
