@@ -4077,7 +4077,10 @@ CREATE TABLE [dbo].[sanad1] (
     [bas] int NULL DEFAULT ((0)),
     [ekhtlaf] nvarchar(50) NULL,
     -- The central upload (Frm_vorod.ErsalKol2FensaroSh) reads it before the payroll upload adds it.
-    [ErsalOmraniSaman] int NOT NULL DEFAULT(0)
+    [ErsalOmraniSaman] int NOT NULL DEFAULT(0),
+    -- Added by Fensaro's sign-in (Frm_vorod) before the module opens; the voucher window writes them.
+    [SabtKonandeh] nvarchar(50) NOT NULL DEFAULT(''),
+    [Creator] nvarchar(50) NOT NULL DEFAULT('')
 )
 GO
 

@@ -178,18 +178,18 @@ Public Class JobTests
         SeedChart()
         SeedVoucher(504, 0)
         Exec("delete from samat where code_dy='0'")
-        Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+        Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,NMVariz,code_a,code_sh,code_b,code_da,code_dy) values (0,0,0,'0','0','0','0','0')")
         Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
         Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال آزمایش','1403/01/01','1403/12/29','0','0','0','0','0')", args:={"@y", Year})
         Dim f As New Form_sanad_ha1a
         Try
-            Dim opened = AnsweringYes(Sub() Showing(f))
-            opened.Add(f.Visible.ToString())
-            opened.AddRange(AnsweringYes(Sub() Ctl(Of Control)(f, "TextBox1").Text = "504"))
+            Showing(f)
+            Ctl(Of Control)(f, "TextBox1").Text = "504"
             Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
-            Assert.True(grid.Rows.Count = 2, f.Visible & " " & String.Join(" / ", opened))
+            Assert.Equal(2, grid.Rows.Count)
             For r As Integer = 0 To 1
                 grid.CurrentCell = grid.Rows(r).Cells(5 + r)
+                grid.Rows(r).Cells(1).Value = If(r = 0, "101001", "301001")
                 grid.Rows(r).Cells(5 + r).Value = 7000D
                 Invoke(f, "sabt2")
             Next

@@ -55,6 +55,9 @@ Module SignedIn
         set_data.code_a = "0" : set_data.code_sh = "0" : set_data.code_b = "0" : set_data.code_da = "0" : set_data.code_dy = "0"
         set_data.id_salmali = Year
         set_data.salmali = Sal
+        ' Today's Shamsi date, which the module's main window sets at its start (Form_Main_mali_a1).
+        Dim pc As New PersianCalendar
+        set_data.date_roze = pc.GetYear(Date.Now) & "/" & pc.GetMonth(Date.Now).ToString("00") & "/" & pc.GetDayOfMonth(Date.Now).ToString("00")
         Exec("delete from Vorod_mali where code=1", sys:=True)
         Dim cols As String = String.Join(",", Enumerable.Range(1, 36).Select(Function(i) "a" & i))
         Exec("insert into Vorod_mali (code,name,ramze," & cols & ") values (1,N'test',@r," & String.Join(",", Enumerable.Repeat("1", 36)) & ")", sys:=True, args:={"@r", set_data.ramz})
