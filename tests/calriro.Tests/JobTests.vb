@@ -222,6 +222,36 @@ Public Class JobTests
         Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
     End Sub
 
+    ' A cash receipt is saved by Save (sabt): the header the cash amount made (daryaft1) gets the
+    ' payer and income accounts chosen after it.
+    <Fact>
+    Public Sub CashReceiptIsSaved()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال آزمایش','1403/01/01','1403/12/29','0','0','0','0','0')", args:={"@y", Year})
+        Dim f As New Form_Kh_Daryaft2
+        Try
+            AnsweringYes(Sub() Showing(f))
+            For Each kv In {({"t2", "1403/02/01"}), ({"t15", "اجاره"}), ({"t17", "250000"}), ({"t13", "250000"})}
+                Ctl(Of Control)(f, kv(0)).Text = kv(1)
+            Next
+            Ctl(Of CheckBox)(f, "ch1").Checked = True
+            Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
+            For Each kv In {({"t5", "301001"}), ({"t6", "بستانکاران"}), ({"t9", "101001"}), ({"t10", "صندوق"}), ({"t12", "صندوق"}), ({"t13", "250000"})}
+                Ctl(Of Control)(f, kv(0)).Text = kv(1)
+            Next
+            SetMember(f, "code_g_daryaftkonande", 3)
+            SetMember(f, "code_g_daramad", 1)
+            Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+            Dim row = Query("select mablag_nagd,code_g_daryaftkonande,code_g_daramad,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"250000", "3", "1", "اجاره"}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        Finally
+            f.Close()
+            f.Dispose()
+        End Try
+    End Sub
+
     ' --- books and reports ---
 
     <Fact>
