@@ -4087,7 +4087,10 @@ CREATE TABLE [dbo].[sanad1] (
     [bas] int NULL DEFAULT ((0)),
     [ekhtlaf] nvarchar(50) NULL,
     -- The central upload (Frm_vorod.ErsalKol2FensaroSh) reads it before the payroll upload adds it.
-    [ErsalOmraniSaman] int NOT NULL DEFAULT(0)
+    [ErsalOmraniSaman] int NOT NULL DEFAULT(0),
+    -- Added by Fensaro's sign-in (Frm_vorod) before the module opens; the voucher window writes them.
+    [SabtKonandeh] nvarchar(50) NOT NULL DEFAULT(''),
+    [Creator] nvarchar(50) NOT NULL DEFAULT('')
 )
 GO
 
@@ -5553,13 +5556,16 @@ CREATE TABLE [dbo].[daryaftmaliprint] (
 )
 GO
 
+-- code_v1/code_v2: a dependent group and subgroup the user may not see (the ledgers filter on them).
 CREATE TABLE [dbo].[DatstrasiHesab] (
     [code_k] int NULL,
     [IdKarbar] int NULL,
     [code_g] int NULL,
     [code_m] int NULL,
     [code_t] int NULL,
-    [code_t2] int NULL
+    [code_t2] int NULL,
+    [code_v1] int NULL,
+    [code_v2] int NULL
 )
 GO
 
