@@ -34,4 +34,26 @@ Partial Public Class Frm_Main_payroll
         G_Frm_M_gozaresh_Hogog01a.ShowDialog()
         G_Frm_M_gozaresh_Hogog01a.Dispose()
     End Sub
+
+    ''' <summary>"خالی کردن پایگاه داده" (tools menu, beside backup and restore): after the user confirms,
+    ''' deletes every row of the payroll's tables (the p_ tables of the company database; the
+    ''' accounting tables that share that database are left alone) and forgets the chosen fiscal year.</summary>
+    Private Sub خالیکردنپایگاهدادهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles خالیکردنپایگاهدادهToolStripMenuItem.Click
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید همه اطلاعات حقوق و دستمزد حذف شود ؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign, 0) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Try
+            Dim tables As DataTable = CType(objDbfunctions.FunQry(" select TABLE_NAME from INFORMATION_SCHEMA.TABLES where TABLE_TYPE='BASE TABLE' ", ClsFunction.DataType.DataTable), DataTable)
+            For Each row As DataRow In tables.Rows
+                Dim name As String = row(0).ToString
+                If name.StartsWith("p_", StringComparison.OrdinalIgnoreCase) Then
+                    objDbfunctions.FunQry(" delete from [" & name & "] ", ClsFunction.DataType.DataTable)
+                End If
+            Next
+            id_salmali = 0
+            ToolStripTextBox5.Text = ""
+            ToolStripStatusLabel5.Text = ""
+            Pmsgbox.ShowMessage(1, "پایگاه داده خالی شد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, "شبکه به پایگاه داده دسترسی ندارد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        End Try
+    End Sub
 End Class
