@@ -28,31 +28,31 @@ Partial Public Class A_Frm_Etelaate_Maliat
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll10 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll11 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll13 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll12 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll14 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll16 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll15 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll17 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll20 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll19 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll18 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll24 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll23 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll22 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll21 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll25 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll10 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll13 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll12 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll14 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll16 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll15 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll17 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll20 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll19 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll18 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll24 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll23 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll22 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll21 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll25 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_fensaroAll
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -62,8 +62,8 @@ Partial Public Class A_Frm_Etelaate_Maliat
     Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column9 As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextboxX_chekadAll26 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll27 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll26 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll27 As fensaro.TextboxX_fensaroAll
     Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -120,6 +120,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        JoinTwinNames()
     End Sub
 
 End Class

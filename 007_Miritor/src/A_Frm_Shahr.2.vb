@@ -1,13 +1,13 @@
 Partial Public Class A_Frm_Shahr
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll10 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll10 As fensaro.TextboxX_fensaroAll
 
     Dim dt As DataTable
 

@@ -7,10 +7,10 @@ Imports Calriro
 Partial Public Class A_Frm_Shahr
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll11 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll13 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll11 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll13 As fensaro.TextboxX_fensaroAll
 
 
     ''' <summary>

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Partial Public Class A_Frm_Shahr
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll12 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll12 As fensaro.TextboxX_fensaroAll
 
     Private Sub edit()
         ' The guard also covers callers other than the button, since a disabled button raises no

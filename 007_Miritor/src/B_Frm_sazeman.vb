@@ -10,21 +10,21 @@ Partial Public Class B_Frm_sazeman
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll5 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll4 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll6 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll7 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll8 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll9 As fensaro.TextboxX_fensaroAll
     Friend WithEvents ComboBox1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
+    Friend WithEvents Combobox_chekad1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -34,7 +34,7 @@ Partial Public Class B_Frm_sazeman
     Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents TCodeSazman As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
@@ -66,6 +66,7 @@ Partial Public Class B_Frm_sazeman
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        JoinTwinNames()
     End Sub
 
     'Form overrides dispose to clean up the component list.

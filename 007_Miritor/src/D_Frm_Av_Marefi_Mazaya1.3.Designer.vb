@@ -18,16 +18,16 @@ Partial Class D_Frm_Av_Marefi_Mazaya1
     Friend WithEvents TextBoxX10 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TextBoxX11 As fensaro.TextboxX_fensaroAll
     Friend WithEvents TextBoxX4 As fensaro.TextboxX_fensaroAll
-    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
-    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_fensaroAll
+    Friend WithEvents TextboxX_chekadAll2 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents انواعاستخدامToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents جایگذاریخصوصیاتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
+    Friend WithEvents Combobox_chekad1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_chekadAll
+    Friend WithEvents TextboxX_chekadAll3 As fensaro.TextboxX_fensaroAll
     Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
     Friend WithEvents GroupPanel2 As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX

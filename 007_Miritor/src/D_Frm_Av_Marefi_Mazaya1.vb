@@ -98,6 +98,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        JoinTwinNames()
     End Sub
 
     'Form overrides dispose to clean up the component list.
