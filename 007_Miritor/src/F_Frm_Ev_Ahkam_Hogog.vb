@@ -106,6 +106,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        JoinTwinNames()
     End Sub
 
 End Class

@@ -97,4 +97,10 @@ Partial Public Class Frm_KososoiyatAvamel
         D_Frm_Av_marefi_Taahodat_karfarma11.Dispose()
         If Not SaveToolStripButton.Enabled Then Dbshow()
     End Sub
+
+    ''' <summary>Another year, or another text in the name filter, shows the list again (Dbshow reads both).</summary>
+    Private Sub YearOrName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged, tn.TextChanged
+        If SaveToolStripButton.Enabled Then Exit Sub
+        Dbshow()
+    End Sub
 End Class
