@@ -63,4 +63,22 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste1
         biginedit = False
         form_shown = False
     End Sub
+
+    ''' <summary>Enter in a level grid opens the next level for the current row, as a double-click does (the sub-group levels end at the fifth tab).</summary>
+    Private Sub LevelGrids_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown, DataGridView2.KeyDown, DataGridView3.KeyDown, DataGridView4.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        e.Handled = True
+        If sender Is DataGridView1 Then DataGridView1_CellDoubleClick(sender, Nothing)
+        If sender Is DataGridView2 Then DataGridView2_CellDoubleClick(sender, Nothing)
+        If sender Is DataGridView3 Then DataGridView3_CellDoubleClick(sender, Nothing)
+        If sender Is DataGridView4 Then DataGridView4_CellDoubleClick(sender, Nothing)
+    End Sub
+
+    ''' <summary>"راهنما": the payroll help, as the main window's help item opens it.</summary>
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
+        Try
+            System.Diagnostics.Process.Start(set_data.buffer & "\HelpHogog\help_hogoog.htm")
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class

@@ -63,4 +63,17 @@ Partial Public Class G_Frm_M_gozaresh_Hogog3
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>Entering one search box of a list empties its other one, as the monthly list windows do (one filter at a time).</summary>
+    Private Sub SearchBoxes_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles t3.Enter, t4.Enter, t7.Enter, t8.Enter
+        If sender Is t3 Then t4.Clear()
+        If sender Is t4 Then t3.Clear()
+        If sender Is t7 Then t8.Clear()
+        If sender Is t8 Then t7.Clear()
+    End Sub
+
+    ''' <summary>The two counts are not typed into: focus goes on to the navigator.</summary>
+    Private Sub Counts_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles t5.Enter, t6.Enter
+        Me.ActiveControl = Me.BindingNavigator1
+    End Sub
 End Class
