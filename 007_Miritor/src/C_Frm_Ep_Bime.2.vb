@@ -7,7 +7,7 @@ Partial Public Class C_Frm_Ep_Bime
     Friend WithEvents ToolStripButton13 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton14 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Combobox_chekad1 As combobox_chekad.combobox_chekad
+    Friend WithEvents Combobox_chekad1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents ToolStripButton31 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton32 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton33 As System.Windows.Forms.ToolStripButton
@@ -15,9 +15,9 @@ Partial Public Class C_Frm_Ep_Bime
     Friend WithEvents Co1 As combobox_fensaro.combobox_fensaro
     Friend WithEvents Co3 As combobox_fensaro.combobox_fensaro
     Friend WithEvents Co2 As combobox_fensaro.combobox_fensaro
-    Friend WithEvents Combobox_chekad2 As combobox_chekad.combobox_chekad
-    Friend WithEvents Combobox_chekad4 As combobox_chekad.combobox_chekad
-    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_chekadAll
+    Friend WithEvents Combobox_chekad2 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents Combobox_chekad4 As combobox_fensaro.combobox_fensaro
+    Friend WithEvents TextboxX_chekadAll1 As fensaro.TextboxX_fensaroAll
 
     Dim dt As DataTable
 
