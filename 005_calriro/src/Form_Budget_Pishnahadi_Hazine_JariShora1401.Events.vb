@@ -138,4 +138,25 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora1401
         End If
     End Sub
 
+    ''' <summary>
+    ''' Delete (F5/F7): after the user agrees, the amounts typed on the current line (the editable
+    ''' columns 2, 3, 4, 5, 6, 7) are cleared, and the line saved (sabt2); refused once the budget is registered
+    ''' and on the totals row.
+    ''' </summary>
+    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
+        If ToolStripButton3.Enabled = False Or sabt_form = True Then Exit Sub
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        Dim r As DataGridViewRow = DataGridView1.CurrentRow
+        If r Is Nothing OrElse r.Index = DataGridView1.Rows.Count - 1 Then Exit Sub
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
+        For Each c As Integer In New Integer() {2, 3, 4, 5, 6, 7}
+            r.Cells(c).Value = 0
+        Next
+        sabt2(r.Index)
+        set_jammablag()
+    End Sub
+
 End Class

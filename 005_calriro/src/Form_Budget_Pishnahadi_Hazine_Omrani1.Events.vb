@@ -84,4 +84,28 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         t1.SelectionStart = Len(t1.Text)
     End Sub
 
+    ''' <summary>
+    ''' The project's funding sources (DataGridView1: source, credit) are read-only; entering a row
+    ''' puts its source in cm1 and its credit in t10 to be changed there.
+    ''' </summary>
+    Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
+        ' Only the user's own move in the list; a refill of the list leaves cm1 and t10 alone.
+        If Not DataGridView1.Focused Then Exit Sub
+        If e.RowIndex < 0 Or e.RowIndex >= DataGridView1.Rows.Count Then Exit Sub
+        cm1.Text = Trim(DataGridView1.Rows(e.RowIndex).Cells(0).Value & "")
+        t10.Text = Val(DataGridView1.Rows(e.RowIndex).Cells(1).Value & "")
+    End Sub
+
+    ''' <summary>
+    ''' A source picked in cm1 shows the credit already entered for it in the list (t10), or an
+    ''' empty amount for a new source.
+    ''' </summary>
+    Private Sub cm1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cm1.SelectedIndexChanged
+        Dim credit As String = ""
+        For Each r As DataGridViewRow In DataGridView1.Rows
+            If Trim(r.Cells(0).Value & "") = Trim(cm1.Text) Then credit = Val(r.Cells(1).Value & "").ToString
+        Next
+        t10.Text = credit
+    End Sub
+
 End Class

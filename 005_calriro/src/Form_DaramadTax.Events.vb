@@ -19,4 +19,20 @@ Partial Public Class Form_DaramadTax
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBoxX4.Focus()
     End Sub
 
+    ''' <summary>
+    ''' "Attach appendices": the scanned appendices of this sheet (TextBox1) in the attachments
+    ''' form, kept apart from vouchers (Noe 0), the other sheets (1, 2) under Noe 3, the kind this
+    ''' form's attached documents (Form_sanadmadark, noe 3) use.
+    ''' </summary>
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
+        If Val(TextBox1.Text) = 0 Then
+            Pmsgbox.ShowMessage(1, "برگه فوق خالی می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Form_zamayemS1.Noe = 3
+        Form_zamayemS1.code_s = Val(TextBox1.Text)
+        Form_zamayemS1.ShowDialog()
+        Form_zamayemS1.Dispose()
+    End Sub
+
 End Class

@@ -119,4 +119,94 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
         Close()
     End Sub
 
+    ''' <summary>
+    ''' Sets this kind's opening cheques registered (sabt 1) or open again (0), the flag Shown reads
+    ''' into t4.
+    ''' </summary>
+    Private Sub AvalRegister(ByVal value As String)
+        Dim cmd As SqlCommand = AvalCommand("update " & AvalTable() & " set sabt=@sabt where " & AvalKeys)
+        cmd.Parameters.AddWithValue("@sabt", value)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Save (F4): after the user agrees, the openings are registered and locked.</summary>
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        If SaveToolStripButton.Enabled = False Or Trim(t4.Text) <> "" Then Exit Sub
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
+        AvalRegister("1")
+        t4.Text = 1
+    End Sub
+
+    ''' <summary>Undo registration (F8): the openings may be edited again.</summary>
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+        If ToolStripButton3.Enabled = False Or Trim(t4.Text) = "" Then Exit Sub
+        If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق برگشت ثبت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
+        AvalRegister("0")
+        t4.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Registered (t4 set): the list is read-only, Save and delete are off and undo is on; open:
+    ''' the other way round.
+    ''' </summary>
+    Private Sub t4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t4.TextChanged
+        Dim sabt As Boolean = Trim(t4.Text) <> ""
+        DataGridView1.ReadOnly = sabt
+        SaveToolStripButton.Enabled = Not sabt
+        ToolStripButton1.Enabled = Not sabt
+        ToolStripButton3.Enabled = sabt
+    End Sub
+
+    ''' <summary>
+    ''' F1 in an account column opens the account picker for it, which fills the row and saves it
+    ''' (Form_entakhab_hasab_asli: noe 6 bank account, column 7; noe 3 income, 8; noe 4 payer, 9;
+    ''' noe 5 other party, 11).
+    ''' </summary>
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode <> Keys.F1 OrElse DataGridView1.CurrentCell Is Nothing OrElse Trim(t4.Text) <> "" Then Exit Sub
+        Dim noe_picker As Integer
+        Select Case DataGridView1.CurrentCell.ColumnIndex
+            Case 7 : noe_picker = 6
+            Case 8 : noe_picker = 3
+            Case 9 : noe_picker = 4
+            Case 11 : noe_picker = 5
+            Case Else : Exit Sub
+        End Select
+        e.Handled = True
+        Form_sanad_ha1a.s3 = ""
+        Form_entakhab_hasab_asli.noe = noe_picker
+        Form_entakhab_hasab_asli.ShowDialog()
+        Form_entakhab_hasab_asli.noe = 0
+    End Sub
+
+    ''' <summary>The cheque amount (column 2) takes digits only.</summary>
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 2)
+    End Sub
+
+    ''' <summary>
+    ''' "Changes of the agreed date" of the current cheque, as on the receipt and payment forms:
+    ''' a row with a due date (column 4) must be chosen.
+    ''' </summary>
+    Private Sub تغییراتتاریختوافقشدهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تغییراتتاریختوافقشدهToolStripMenuItem.Click
+        If DataGridView1.Rows.Count < 1 Then Exit Sub
+        If DataGridView1.CurrentRow Is Nothing Then
+            Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Trim(DataGridView1.CurrentRow.Cells(4).Value & "") = "" Then
+            Pmsgbox.ShowMessage(1, "تاریخ چک وارد نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Try
+            Form_Kh_Takhertarikhdaryafy.ShowDialog()
+            Form_Kh_Takhertarikhdaryafy.Dispose()
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class

@@ -174,4 +174,82 @@ Partial Public Class Form_Kh_Pardakht1
         sabt1()
     End Sub
 
+    ''' <summary>
+    ''' The voucher number (t4) sets the toolbar and the read-only state (set_sabt); a 0 reads as
+    ''' no voucher, as on the twin Form_Kh_Daramad1.
+    ''' </summary>
+    Private Sub t4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t4.TextChanged
+        set_sabt()
+        If Trim(t4.Text) = "0" Then t4.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' F1 in the payer box (t5, "انتخاب با F1") opens the account picker, which fills t5/t6 and
+    ''' the payer codes and saves the header (Form_entakhab_hasab_asli, noe 1).
+    ''' </summary>
+    Private Sub t5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyUp
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Or t5.Enabled = False Then Exit Sub
+        Form_sanad_ha1a.s3 = ""
+        Form_entakhab_hasab_asli.noe = 1
+        Form_entakhab_hasab_asli.ShowDialog()
+        Form_entakhab_hasab_asli.noe = 0
+    End Sub
+
+    ''' <summary>
+    ''' "Cash" is part of the header (nagde): ticking it saves the header at once (sabt1), as the
+    ''' other header fields do.
+    ''' </summary>
+    Private Sub ch1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ch1.Click
+        sabt1()
+    End Sub
+
+    ''' <summary>Cheque amount (3) and number (4) take digits only.</summary>
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView1, e, 3, 4)
+    End Sub
+
+    ''' <summary>The cash amount (column 1) takes digits only.</summary>
+    Private Sub DataGridView3_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView3.EditingControlShowing
+        BudgetGrid.EditingControl(DataGridView3, e, 1)
+    End Sub
+
+    ''' <summary>
+    ''' An edited cash row (amount, slip number, slip date, purpose; id in column 5) is saved to
+    ''' its pardakht3 row, and the cash total tf and the payment total t17 follow.
+    ''' </summary>
+    Private Sub DataGridView3_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellEndEdit
+        If e.RowIndex < 0 Or e.RowIndex >= DataGridView3.Rows.Count Then Exit Sub
+        Dim row As DataGridViewRow = DataGridView3.Rows(e.RowIndex)
+        Try
+            Dim cmd As New SqlCommand("update pardakht3 set mablag_nagd=@mablag_nagd, sh_phish=@sh_phish, date_fish=@date_fish, babat=@babat where id=@id and " & PardakhtKeys, ClsFunction.setcon())
+            AddPardakhtKeys(cmd, t1.Text)
+            cmd.Parameters.AddWithValue("@id", Val(row.Cells(5).Value & ""))
+            cmd.Parameters.AddWithValue("@mablag_nagd", Val(Replace(row.Cells(1).Value & "", ",", "")))
+            cmd.Parameters.AddWithValue("@sh_phish", Trim(row.Cells(2).Value & ""))
+            cmd.Parameters.AddWithValue("@date_fish", Trim(row.Cells(3).Value & ""))
+            cmd.Parameters.AddWithValue("@babat", Trim(row.Cells(4).Value & ""))
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
+        Dim total As Decimal = 0
+        For Each r As DataGridViewRow In DataGridView3.Rows
+            total += Val(Replace(r.Cells(1).Value & "", ",", ""))
+        Next
+        tf.Text = total
+        t17.Text = Val(Replace(t13.Text, ",", "")) + Val(Replace(t16.Text, ",", "")) + Val(Replace(tf.Text, ",", ""))
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the last column of the last cash row adds a new cash row (insert3), as Enter at
+    ''' the end of the cheque grid adds a cheque (insert1).
+    ''' </summary>
+    Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
+        If e.KeyCode <> Keys.Enter OrElse DataGridView3.CurrentCell Is Nothing Then Exit Sub
+        If DataGridView3.CurrentCell.RowIndex = DataGridView3.Rows.Count - 1 And DataGridView3.CurrentCell.ColumnIndex = 4 Then
+            e.Handled = True
+            insert3()
+        End If
+    End Sub
+
 End Class

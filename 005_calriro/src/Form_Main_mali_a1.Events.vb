@@ -400,4 +400,17 @@ Partial Public Class Form_Main_mali_a1
         End If
     End Sub
 
+    ''' <summary>
+    ''' "Update coding" (user 110 only, like the account-code rebuild beside it): the budget codes of
+    ''' the open fiscal year are brought up to date for this unit (Form_salmali.updatebodje, noe 0;
+    ''' it asks first).
+    ''' </summary>
+    Private Sub آپدیتکدینکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles آپدیتکدینکToolStripMenuItem.Click
+        If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Form_salmali.updatebodje(CStr(set_data.salmali), CStr(set_data.id_salmali), 0)
+    End Sub
+
 End Class
