@@ -89,8 +89,9 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
     ''' puts its source in cm1 and its credit in t10 to be changed there.
     ''' </summary>
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
-        ' Only the user's own move in the list; a refill of the list leaves cm1 and t10 alone.
-        If Not DataGridView1.Focused Then Exit Sub
+        ' Only the user's own move in the list (keys or a click); a refill of the list leaves cm1
+        ' and t10 alone.
+        If Not (DataGridView1.Focused Or Control.MouseButtons = MouseButtons.Left) Then Exit Sub
         If e.RowIndex < 0 Or e.RowIndex >= DataGridView1.Rows.Count Then Exit Sub
         cm1.Text = Trim(DataGridView1.Rows(e.RowIndex).Cells(0).Value & "")
         t10.Text = Val(DataGridView1.Rows(e.RowIndex).Cells(1).Value & "")
