@@ -11,7 +11,7 @@ Partial Class Frm_K_UserDastrasi
     Private Shared ReadOnly Codes() As String = {"code_a", "code_sh", "code_b", "code_da", "code_dy"}
     Private Shared ReadOnly Names() As String = {"name_a", "name_sh", "name_b", "name_da", "name_dy"}
 
-    Private Function UserId() As Integer
+    Friend Shared Function UserId() As Integer
         Return CInt(Val(Frm_K_User.TextBox1.Text))
     End Function
 
@@ -35,7 +35,7 @@ Partial Class Frm_K_UserDastrasi
         Return 1
     End Function
 
-    Private Function Key(ByVal r As DataRow, ByVal sath As Integer) As String
+    Private Shared Function Key(ByVal r As DataRow, ByVal sath As Integer) As String
         Dim s As String = ""
         For i As Integer = 0 To sath - 1
             s &= Trim(r(Codes(i)).ToString) & "|"
@@ -45,6 +45,12 @@ Partial Class Frm_K_UserDastrasi
 
     ' Fills both lists of level sath.
     Private Sub ShowLevel(ByVal sath As Integer)
+        FillLevel(Lists(sath), sath)
+    End Sub
+
+    ' Fills the lists l (not given, given, and their count boxes) of level sath; Frm_DasresiDehyari,
+    ' the same form under another name, fills its own through this.
+    Friend Shared Sub FillLevel(ByVal l() As Object, ByVal sath As Integer)
         Dim cols As String = ""
         For i As Integer = 0 To sath - 1
             cols &= If(i > 0, ", ", "") & Codes(i) & ", " & Names(i)
@@ -67,7 +73,6 @@ Partial Class Frm_K_UserDastrasi
                 dtAll.Rows.Remove(r)
             End If
         Next
-        Dim l() As Object = Lists(sath)
         CType(l(0), Janus.Windows.GridEX.GridEX).DataSource = dtAll
         CType(l(1), Janus.Windows.GridEX.GridEX).DataSource = dtGiven
         CType(l(2), TextBox).Text = dtAll.Rows.Count
@@ -82,7 +87,7 @@ Partial Class Frm_K_UserDastrasi
     End Sub
 
     ' The rows of a list: only the current one, or all.
-    Private Function RowsOf(ByVal grid As Janus.Windows.GridEX.GridEX, ByVal all As Boolean) As List(Of DataRow)
+    Private Shared Function RowsOf(ByVal grid As Janus.Windows.GridEX.GridEX, ByVal all As Boolean) As List(Of DataRow)
         Dim rows As New List(Of DataRow)
         Dim dt As DataTable = TryCast(grid.DataSource, DataTable)
         If dt Is Nothing Then Return rows
@@ -94,7 +99,7 @@ Partial Class Frm_K_UserDastrasi
         Return rows
     End Function
 
-    Private Function UserSaved() As Boolean
+    Private Shared Function UserSaved() As Boolean
         Using com As New SqlCommand("select count(*) from User_Sys where code=@id", con_Sys)
             com.Parameters.AddWithValue("@id", UserId())
             If UserId() > 0 AndAlso Val(com.ExecuteScalar().ToString) > 0 Then Return True
@@ -105,8 +110,12 @@ Partial Class Frm_K_UserDastrasi
 
     ' Gives (give = True) or takes back the current place or all places of level sath.
     Private Sub Dastrasi(ByVal sath As Integer, ByVal give As Boolean, ByVal all As Boolean)
+        SetAccess(Lists(sath), sath, give, all)
+    End Sub
+
+    ' The same on the lists l of level sath (Frm_DasresiDehyari's too).
+    Friend Shared Sub SetAccess(ByVal l() As Object, ByVal sath As Integer, ByVal give As Boolean, ByVal all As Boolean)
         If Not UserSaved() Then Return
-        Dim l() As Object = Lists(sath)
         Dim grid As Janus.Windows.GridEX.GridEX = CType(l(If(give, 0, 1)), Janus.Windows.GridEX.GridEX)
         For Each r As DataRow In RowsOf(grid, all)
             Dim sql As String
@@ -124,7 +133,7 @@ Partial Class Frm_K_UserDastrasi
                 com.ExecuteNonQuery()
             End Using
         Next
-        ShowLevel(sath)
+        FillLevel(l, sath)
     End Sub
 
     Private Sub Frm_K_UserDastrasi_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
