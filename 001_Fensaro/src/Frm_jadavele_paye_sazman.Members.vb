@@ -6,16 +6,15 @@ Imports System.Data.SqlClient
 ''' email, tel, onvan = post, code_vahed = chart unit, g_fal = inactive) and outside it (tab
 ''' TabItem5, d_shakhs_boronsazmani: code_sh, noe = person kind, moasese, name, onvan = title in
 ''' letters, ertebat = relation to the institution, groh = group, tel1, tel2, fax1, fax2, email,
-''' address, g_fal). The lists filter on the columns the search boxes name (famili, onvan,
-''' moasese, g_fal).
+''' address, g_fal). The lists filter on the columns the search boxes name (code_sh, name, famili,
+''' onvan, groh, moasese, g_fal).
 ''' </summary>
 Partial Public Class Frm_jadavele_paye_sazman
 
     ''' <summary>Lists the people inside the organisation under the search filters.</summary>
     Private Sub dg_show1()
         Dim where As String = If(Trim(s_fd & "") = "", " (g_fal=0 or g_fal=1) ", s_fd)
-        Dim dt As New DataTable
-        dt = objDbfunctions.FunQry(" select code_sh, name, famili, onvan from d_shakhs_daronsazmani where " & where & s3 & s4 & " order by code_sh ", ClsFunction.DataType.DataTable)
+        Dim dt As DataTable = Query(" select code_sh, name, famili, onvan from d_shakhs_daronsazmani where " & where & s3 & s4, find_a, " order by code_sh ")
         DataGridView_a.AutoGenerateColumns = False
         Dim names() As String = {"code_sh", "name", "famili", "onvan"}
         For i As Integer = 0 To names.Length - 1
@@ -27,8 +26,7 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' <summary>Lists the people outside the organisation under the search filters.</summary>
     Private Sub dg_show2()
         Dim where As String = If(Trim(s_fb & "") = "", " (g_fal=0 or g_fal=1) ", s_fb)
-        Dim dt As New DataTable
-        dt = objDbfunctions.FunQry(" select code_sh, groh, moasese, name, onvan, noe from d_shakhs_boronsazmani where " & where & s5 & s6 & " order by code_sh ", ClsFunction.DataType.DataTable)
+        Dim dt As DataTable = Query(" select code_sh, groh, moasese, name, onvan, noe from d_shakhs_boronsazmani where " & where & s5 & s6, find_b, " order by code_sh ")
         DataGridView_b.AutoGenerateColumns = False
         Dim names() As String = {"code_sh", "groh", "moasese", "name", "onvan", "noe"}
         For i As Integer = 0 To names.Length - 1
@@ -36,6 +34,31 @@ Partial Public Class Frm_jadavele_paye_sazman
         Next
         DataGridView_b.DataSource = dt
     End Sub
+
+    ''' <summary>
+    ''' The search texts the lists match with LIKE, by column: find_a for the people inside
+    ''' (TextBoxX4 code, TextBoxX7 name), find_b for those outside (te12 group, te14 name).
+    ''' </summary>
+    Private find_a As New Dictionary(Of String, String), find_b As New Dictionary(Of String, String)
+
+    ''' <summary>Runs head, the conditions of find (as parameters) and tail on the company database.</summary>
+    Private Function Query(ByVal head As String, ByVal find As Dictionary(Of String, String), ByVal tail As String) As DataTable
+        Dim cmd As New SqlCommand("", set_data.con)
+        For Each kv As KeyValuePair(Of String, String) In find
+            If kv.Value = "" Then Continue For
+            head &= " and " & kv.Key & " like @" & kv.Key
+            cmd.Parameters.AddWithValue("@" & kv.Key, "%" & kv.Value & "%")
+        Next
+        cmd.CommandText = head & tail
+        Dim dt As New DataTable
+        Try
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        Catch ex As Exception
+        End Try
+        Return dt
+    End Function
 
     ''' <summary>A new person inside the organisation.</summary>
     Private Sub reset_2()
