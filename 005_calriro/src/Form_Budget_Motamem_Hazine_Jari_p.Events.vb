@@ -83,6 +83,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari_p
         End Try
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
         BudgetGrid.Register("sabt_hazinejari_motamem_p", "date_motamem_p", TextBoxX20.Text, 1)
+        sabt_form = True
         SaveToolStripButton.Enabled = False
         ToolStripButton1.Enabled = True
         ToolStripButton3.Enabled = False
@@ -94,6 +95,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari_p
         If ToolStripButton1.Enabled = False Then Exit Sub
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق برگشت ثبت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
         BudgetGrid.Register("sabt_hazinejari_motamem_p", "", "", 0)
+        sabt_form = False
         SaveToolStripButton.Enabled = True
         ToolStripButton1.Enabled = False
         ToolStripButton3.Enabled = True
