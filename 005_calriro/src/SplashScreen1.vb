@@ -4,9 +4,9 @@
 ''' restored backup (Form_TaviezDeh), 9 sends the vouchers (Form_ٍErsal), 11/13/33 import a
 ''' budget workbook (approved revenue, approved current expenses, proposed revenue), 14/17
 ''' renumber vouchers/bills by date, 18 restores a backup (Frm_Restore), 21/23 ledgers to Excel,
-''' 28 the monthly statistics of a date range, 31/32 direct print of the receipts list with or
-''' without letterhead, 69 vouchers from a workbook (Form_sanad_ha1a). 15 and 70-72 have no job
-''' routine in their forms and only show the window.
+''' 15/28 the monthly statistics of the period / of a date range, 31/32 direct print of the
+''' receipts list with or without letterhead, 69 vouchers from a workbook (Form_sanad_ha1a).
+''' 70-72 have no job routine in their form and only show the window.
 ''' </summary>
 Public Class SplashScreen1
     Inherits System.Windows.Forms.Form
@@ -42,6 +42,7 @@ Public Class SplashScreen1
                         Form_Budget_Mosavab_Hazine_Jari.ImportExcellData()
                     End If
                 Case 14 : Form_shomaregozari_asnad1.ShomreDate()
+                Case 15 : Form_Amare_Mahane.print_asli()
                 Case 17 : Form_shomaregozari_asnadSoratRiz.ShomreDate()
                 Case 18 : Frm_Restore.Restor()
                 Case 21 : Form_Daftare_Moen.ErsalExcil()
