@@ -172,6 +172,31 @@ Public Class JobTests
         Assert.False(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=502 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
     End Sub
 
+    ' Numbering by date (ButtonX3: SplashScreen1 noe 14 runs ShomreDate): from the start number
+    ' typed, the vouchers take numbers in date order, their lines with them.
+    <Fact>
+    Public Sub VouchersAreRenumberedByDateWhileTheWaitWindowShows()
+        Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'", args:={"@y", Year})
+        ' sanad2.CodeSEtebar and daramadIRSabt, whose voucher numbers follow too, are made by Fensaro's start (Frm_vorod's SetDatabase).
+        If Not Query("select * from sanad2 where 1=0").Columns.Contains("CodeSEtebar") Then Exec("ALTER TABLE sanad2 ADD CodeSEtebar int NOT NULL DEFAULT(0)")
+        If IsDBNull(Query("select object_id('daramadIRSabt')").Rows(0)(0)) Then
+            Exec("CREATE TABLE [dbo].[daramadIRSabt]([IDNo] [float] NULL,[EDate] [datetime] NULL,[HNo] [float] NULL,[HName] [nvarchar](255) NULL,[Type] [float] NULL,[Amount] [float] NULL,[DType] [float] NULL,[DDate] [datetime] NULL,[DNo] [float] NULL,[RCode] [float] NULL,[Revenue_Name] [nvarchar](50) NULL,[ANo] [nvarchar](255) NULL,[Bank_name] [nvarchar](50) NULL,[Total] [float] NULL,[Descrip] [nvarchar](500) NULL,[RV0510] [nvarchar](255) NULL,[RV0511] [nvarchar](255) NULL,[code_dy] [nvarchar](10) NULL,[salmali] [int] NULL,[code_s] [int] NULL,[IdUser] [int] NULL)")
+            Exec("ALTER TABLE daramadIRSabt ADD NoeA int NOT NULL DEFAULT(2)")
+        End If
+        SeedVoucher(910, 200)
+        SeedVoucher(905, 100)
+        Exec("update sanad1 set date_s='1403/03/01' where salmali=@y and code_s=905 and code_dy='0'", args:={"@y", Year})
+        Dim f As Form = DefaultForm("Form_shomaregozari_asnad1")
+        Ctl(Of Control)(f, "TextBox1").Text = "900"
+        Dim wait As Form = DefaultForm("SplashScreen1")
+        SetMember(wait, "noe", 14)
+        Dim seen = AnsweringYes(Sub() wait.ShowDialog())
+        Dim rows = Query("select s.code_s, sum(d.mab_bad) from sanad1 s join sanad2 d on d.salmali=s.salmali and d.code_s=s.code_s and d.code_dy=s.code_dy where s.salmali=@y and s.code_s>=900 and s.code_dy='0' group by s.code_s order by s.code_s", args:={"@y", Year})
+        Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'", args:={"@y", Year})
+        Dim got = String.Join(" ", rows.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim() & ":" & CDec(r(1)).ToString("0")))
+        Assert.True(got = "900:200 901:100", got & " / " & String.Join(" / ", seen))
+    End Sub
+
     ' Lines typed into the voucher window are saved (sabt2), and Save (sabt) writes the header and posts it.
     <Fact>
     Public Sub VoucherLinesAreSavedAndTheVoucherPosted()
