@@ -490,7 +490,7 @@ public sealed partial class Engine
     {
         var t = TargetTable(DmlTarget(spec.Target, spec.FromClause), out var alias);
         var target = $"{t.Schema}.{Q(t.Name)}";
-        var sets = new List<string>();
+        var sets = new List<(string col, string expr)>();
         string where;
         if (spec.FromClause == null)
         {
@@ -500,7 +500,7 @@ public sealed partial class Engine
                 sets.Add(SetClause(sc, t, scope, null));
             where = spec.WhereClause?.SearchCondition != null ? " WHERE " + TBool(spec.WhereClause.SearchCondition, scope) : "";
             if (spec.TopRowFilter != null) where = $" WHERE rowid IN (SELECT {Q(alias)}.rowid FROM {target} AS {Q(alias)}{where} LIMIT {TExpr(spec.TopRowFilter.Expression, scope, out _)})";
-            int n = NonQuery($"UPDATE {target} AS {Q(alias)} SET {string.Join(", ", sets)}{where}");
+            int n = UpdateFromSnapshot(target, Q(alias), sets, where);
             RowCount = n; Done(0xC5, n);
             return;
         }
@@ -508,8 +508,24 @@ public sealed partial class Engine
         var (fromSql, fscope, talias) = FromForDml(spec.FromClause, spec.WhereClause, t, alias);
         foreach (var sc in spec.SetClauses)
             sets.Add(SetClause(sc, t, fscope, $"FROM {fromSql} AND {Q(talias)}.rowid = \"__upd\".rowid LIMIT 1"));
-        int m = NonQuery($"UPDATE {target} AS \"__upd\" SET {string.Join(", ", sets)} WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
+        int m = UpdateFromSnapshot(target, "\"__upd\"", sets, $" WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
         RowCount = m; Done(0xC5, m);
+    }
+
+    // SQL Server computes every new value from the table as it stood before the UPDATE; SQLite lets a
+    // subquery on the same table see the rows the statement has already changed (a numbering such as
+    // SET n = (SELECT count(*) ... WHERE x.date < t.date) then gives two rows one number). So the new
+    // values are computed first, into a temporary table, and then set.
+    int UpdateFromSnapshot(string target, string alias, List<(string col, string expr)> sets, string where)
+    {
+        var tmp = Q("__upd_values");
+        NonQuery($"DROP TABLE IF EXISTS temp.{tmp}");
+        NonQuery($"CREATE TEMP TABLE {tmp} AS SELECT {alias}.rowid AS rid{string.Concat(sets.Select((x, i) => $", {x.expr} AS v{i}"))} FROM {target} AS {alias}{where}");
+        try
+        {
+            return NonQuery($"UPDATE {target} AS \"__t\" SET {string.Join(", ", sets.Select((x, i) => $"{x.col} = (SELECT v{i} FROM temp.{tmp} WHERE rid = \"__t\".rowid)"))} WHERE rowid IN (SELECT rid FROM temp.{tmp})");
+        }
+        finally { NonQuery($"DROP TABLE IF EXISTS temp.{tmp}"); }
     }
 
     (string sql, Scope scope, string alias) FromForDml(FromClause from, WhereClause wh, TableInfo t, string alias)
@@ -523,7 +539,7 @@ public sealed partial class Engine
         return ($"{f} WHERE {w}", scope, src.Alias);
     }
 
-    string SetClause(SetClause sc, TableInfo t, Scope scope, string correlated)
+    (string col, string expr) SetClause(SetClause sc, TableInfo t, Scope scope, string correlated)
     {
         if (sc is not AssignmentSetClause a) throw new SqlError(40000, 16, "Unsupported SET clause.");
         if (a.Column == null) throw new SqlError(40000, 16, "Variable assignment in UPDATE is not supported by the stand-in.");
@@ -537,7 +553,7 @@ public sealed partial class Engine
         }
         x = ColumnValue(a.NewValue, x, tx, col.Type);
         if (correlated != null) x = $"(SELECT {x} {correlated})";
-        return $"{Q(col.Name)} = {x}";
+        return (Q(col.Name), x);
     }
 
     void Delete(DeleteSpecification spec)
