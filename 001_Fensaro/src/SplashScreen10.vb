@@ -20,7 +20,13 @@ Public Class SplashScreen10
         Controls.Add(Label1)
     End Sub
 
-    Private Sub SplashScreen10_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
+    ' its Shown never shows again (its next ShowDialog hangs).
+    Private Sub SplashScreen10_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        BeginInvoke(New EventHandler(AddressOf SplashScreen10_Shown), Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub SplashScreen10_Shown(ByVal sender As Object, ByVal e As EventArgs)
         Application.DoEvents()
         Dim job As Integer = noe
         noe = 0

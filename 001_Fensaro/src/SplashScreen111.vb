@@ -25,7 +25,13 @@ Public Class SplashScreen111
         Controls.Add(Label1)
     End Sub
 
-    Private Sub SplashScreen111_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
+    ' its Shown never shows again (its next ShowDialog hangs).
+    Private Sub SplashScreen111_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        BeginInvoke(New EventHandler(AddressOf SplashScreen111_Shown), Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub SplashScreen111_Shown(ByVal sender As Object, ByVal e As EventArgs)
         If noe = 0 Then Exit Sub
         Application.DoEvents()
         Cursor = Cursors.WaitCursor

@@ -27,7 +27,13 @@ Public Class SplashScreen1
         Controls.Add(Label1)
     End Sub
 
-    Private Sub SplashScreen1_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
+    ' its Shown never shows again (its next ShowDialog hangs).
+    Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        BeginInvoke(New EventHandler(AddressOf SplashScreen1_Shown), Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub SplashScreen1_Shown(ByVal sender As Object, ByVal e As EventArgs)
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
         Try
