@@ -95,4 +95,44 @@ Partial Public Class Form_main
         s = Format(info.wSecond, "00")
         ToolStripTextBox2.Text = Format(info.wHour, "00") & ":" & m & ":" & s
     End Sub
+
+    ''' <summary>مشخصات شرکت: the company-details window of the suite (calriro's Form_moshakhasat_shercat,
+    ''' the table sharcat), on this program's database, whose sharcat Form2_Shown reads the name from:
+    ''' the company connection is switched to it while the window is open, as this program switches
+    ''' its own connection between the two databases; the name shown follows what was stored.</summary>
+    Private Sub moshakhasat_shercat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moshakhasat_shercat.Click
+        Dim con As SqlClient.SqlConnection = Fensaro.set_data.con
+        If con.State <> ConnectionState.Open Then con.Open()
+        Dim database As String = con.Database
+        con.ChangeDatabase(Fensaro.set_data.DatabaseNameAnbar)
+        Dim frm As New calriro.Form_moshakhasat_shercat
+        Try
+            frm.ShowDialog()
+        Finally
+            frm.Dispose()
+            con.ChangeDatabase(database)
+        End Try
+        Dim dt As DataTable = objDbfunctions.FunQry("SELECT name FROM sharcat", ClsFunction.DataType.DataTable)
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+            nameshekat = RTrim(dt.Rows(0).Item(0).ToString)
+            ToolStripTextBox4.Text = nameshekat
+            ToolStripStatusLabel4.Text = nameshekat
+        End If
+    End Sub
+
+    ''' <summary>تغییر رمز کاربر: the suite's password change (Fensaro's Frm_takheir_ramze_karbar), which
+    ''' also stores the new password in this program's vorod (Form_tarif_karbar_a.Translate) through
+    ''' Fensaro's warehouse connection con_Anbar: where nothing has pointed that at this program's
+    ''' database yet, it gets the sign-in's connection string.</summary>
+    Private Sub tagiir_ramze_karbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tagiir_ramze_karbar.Click
+        If Fensaro.modPublic.con_Anbar.State = ConnectionState.Closed AndAlso Fensaro.modPublic.con_Anbar.ConnectionString = "" Then
+            Fensaro.modPublic.con_Anbar.ConnectionString = Form_voroda.con.ConnectionString
+        End If
+        Dim frm As New Fensaro.Frm_takheir_ramze_karbar
+        Try
+            frm.ShowDialog()
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
 End Class
