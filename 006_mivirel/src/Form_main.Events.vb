@@ -102,6 +102,10 @@ Partial Public Class Form_main
     ''' its own connection between the two databases; the name shown follows what was stored.</summary>
     Private Sub moshakhasat_shercat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moshakhasat_shercat.Click
         Dim con As SqlClient.SqlConnection = Fensaro.set_data.con
+        ' A start of this program on its own opens no company connection: the window gets the
+        ' sign-in's for as long as it is open.
+        Dim own As Boolean = con.ConnectionString = ""
+        If own Then con.ConnectionString = Form_voroda.con.ConnectionString
         If con.State <> ConnectionState.Open Then con.Open()
         Dim database As String = con.Database
         con.ChangeDatabase(Fensaro.set_data.DatabaseNameAnbar)
@@ -110,7 +114,12 @@ Partial Public Class Form_main
             frm.ShowDialog()
         Finally
             frm.Dispose()
-            con.ChangeDatabase(database)
+            If own Then
+                con.Close()
+                con.ConnectionString = ""
+            Else
+                con.ChangeDatabase(database)
+            End If
         End Try
         Dim dt As DataTable = objDbfunctions.FunQry("SELECT name FROM sharcat", ClsFunction.DataType.DataTable)
         If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
