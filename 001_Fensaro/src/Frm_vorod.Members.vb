@@ -42,6 +42,10 @@ Partial Public Class Frm_vorod
             set_data.con_Sys.Open()
         Catch ex As Exception
         End Try
+        ' The warehouse database (mivirel's), where the user forms (Frm_K_User) also write.
+        If set_data.DatabaseNameAnbar = "" Then set_data.DatabaseNameAnbar = "mivirel"
+        modPublic.con_Anbar.Close()
+        modPublic.con_Anbar.ConnectionString = "server=" & sting1 & "; database=" & set_data.DatabaseNameAnbar & " ;" & login
         ' The company database: the default one (shercat.pishfarz), else the first.
         Dim company As DataTable = objDbfunctions.FunQry_Sys(" select * from shercat order by id ", ClsFunction.DataType.DataTable)
         If company.Rows.Count > 0 Then
