@@ -276,4 +276,14 @@ Partial Public Class Form_sanad_ha1a
         check_mostanadat_sanad(kol)
     End Sub
 
+    ''' <summary>As in Form_soratvazyat, the window opens on the date box (Load's own Focus comes before the window shows).</summary>
+    Private Sub Form_sanad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        TextBox2.Focus()
+    End Sub
+
+    ''' <summary>The voucher number takes digits and Backspace only, as in Form_soratvazyat.</summary>
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        If Not IsNumeric(e.KeyChar) And e.KeyChar <> vbBack Then e.KeyChar = Chr(0)
+    End Sub
+
 End Class
