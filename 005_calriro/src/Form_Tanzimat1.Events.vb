@@ -177,4 +177,43 @@ Partial Public Class Form_Tanzimat1
         t5.SelectionStart = Len(t5.Text)
     End Sub
 
+    ' Number boxes (the signer's code, the days before a cheque falls due, the cost-centre count)
+    ' take digits and Backspace only; their TextChanged handlers read them with Val.
+    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles t1.KeyPress, TextBox9.KeyPress, t11.KeyPress
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = vbBack Then e.KeyChar = Chr(0)
+    End Sub
+
+    ' Lists are chosen from, not typed into, as ComboBox3 is; Delete goes back to the first choice,
+    ' as in ComboBox4 and ComboBox5.
+    Private Sub List_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBox4.KeyPress, ComboBox5.KeyPress, ComboBox13.KeyPress
+        e.KeyChar = Chr(0)
+        e.Handled = True
+    End Sub
+
+    Private Sub ComboBox13_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox13.KeyUp
+        If e.KeyCode = Keys.Delete And ComboBox13.Items.Count > 0 Then ComboBox13.Text = Trim(ComboBox13.Items(0))
+    End Sub
+
+    ''' <summary>"انتخاب امضا": the signature image of the signer in t1 is scanned or loaded in
+    ''' Frm_Emza, which stores it on that signer (or, with "اعمال در کلیه دهیاری ها", on every
+    ''' signer with the same role and dates).</summary>
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
+        If Trim(t1.Text) = "" Then
+            Pmsgbox.ShowMessage(1, "لطفا کد را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            t1.Focus()
+            Exit Sub
+        End If
+        Frm_Emza.cod = Trim(t1.Text)
+        Frm_Emza.amzakonade = Trim(ComboBox3.Text)
+        Frm_Emza.date_as = Trim(t4.Text)
+        Frm_Emza.date_ta = Trim(t5.Text)
+        Frm_Emza.alldeh = CheckBox14.Checked
+        Frm_Emza.ShowDialog()
+    End Sub
+
+    ''' <summary>The form's cancel button (Esc): closes, as the return button does.</summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
 End Class
