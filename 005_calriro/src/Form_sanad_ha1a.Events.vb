@@ -286,4 +286,186 @@ Partial Public Class Form_sanad_ha1a
         If Not IsNumeric(e.KeyChar) And e.KeyChar <> vbBack Then e.KeyChar = Chr(0)
     End Sub
 
+    ' The amount box shown over the grid while an amount is typed only echoes the cell; focus
+    ' goes back to the lines, as from the total boxes.
+    Private Sub TextboxX_chekad2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxX_chekad2.Enter
+        Me.ActiveControl = DataGridView1
+    End Sub
+
+    ' The checks the line prints of Form_sanad_ha1Del make before printing from a line: a
+    ' registered voucher, cheque control on, a selected line paid out (credit above zero).
+    Private Function LineToPrint() As Boolean
+        If CheckBox2.Checked = False Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        If Not (DataGridView1.Rows.Count > 0 And sh = True) Then Return False
+        Try
+            If DataGridView1.CurrentCell.Selected = False Then Throw New InvalidOperationException
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End Try
+        Return Val(DataGridView1.CurrentRow.Cells(6).Value & "") > 0
+    End Function
+
+    ' The current line of the voucher (its key r is grid column 18).
+    Private Function CurrentLine(ByVal columns As String) As DataTable
+        Return SanadTable("select " & columns & " from sanad2 where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and r=@r and code_s=@code_s",
+                          "@r", CInt(Val(DataGridView1.CurrentRow.Cells(18).Value & "")), "@code_s", CInt(Val(TextBox1.Text)))
+    End Function
+
+    ''' <summary>
+    ''' "دستور پرداخت": the payment order of the selected paid-out line, on the bank account of the
+    ''' line's account, as Form_sanad_ha1Del prints it (its generic layout Sanade_DastorPay; the
+    ''' layouts that form keeps for named organisations are not in this form).
+    ''' </summary>
+    Private Sub دستورپرداختToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دستورپرداختToolStripMenuItem.Click
+        If Not LineToPrint() Then Exit Sub
+        If CurrentLine("dae_ch,mab_bas,shomare,vagh").Rows.Count < 1 Then Exit Sub
+        Dim row As DataGridViewRow = DataGridView1.CurrentRow
+        Dim F As DataTable = SanadTable("select name_b, name as NSameShobe, shomare_hesab from moshakhasat_bank_show where salmali=@salmali and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2 and code_a=@code_a and Expr1=@code_sh and Expr2=@code_b and code_da=@code_da and code_dy=@code_dy",
+                                        "@g", Val(row.Cells(8).Value & ""), "@k", Val(row.Cells(9).Value & ""), "@m", Val(row.Cells(10).Value & ""), "@t", Val(row.Cells(11).Value & ""), "@t2", Val(row.Cells(16).Value & ""))
+        If F.Rows.Count < 1 Then
+            Pmsgbox.ShowMessage(1, "مشخصات بانک ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        Dim dastor_pardakht As New Sanade_DastorPay
+        chap_samat = True
+        rep_set.seting(dastor_pardakht)
+        chap_samat = False
+        If set_narmafzar.NoeMali = 3 Then
+            dastor_pardakht.SetParameterValue("moshakhasat", name_a & Environment.NewLine & name_sh & Environment.NewLine & name_b & Environment.NewLine & name_da)
+        Else
+            dastor_pardakht.SetParameterValue("moshakhasat", "")
+        End If
+        dastor_pardakht.SetParameterValue("ShJ", Trim(F.Rows(0).Item("shomare_hesab").ToString))
+        dastor_pardakht.SetParameterValue("name_sh", set_data.name_shercat)
+        ' The samat flag BabatDastorpardakht takes the voucher's narration instead of the line's.
+        If SanadTable("select BabatDastorpardakht from samat where BabatDastorpardakht='1' and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy").Rows.Count > 0 Then
+            dastor_pardakht.SetParameterValue("babat", TextBox3.Text.Trim)
+        Else
+            dastor_pardakht.SetParameterValue("babat", row.Cells(4).Value & "")
+        End If
+        dastor_pardakht.RecordSelectionFormula = " {sanad2.r}=" & Val(row.Cells(18).Value & "") & " and {sanad2.code_a}='" & set_data.code_a & "' and {sanad2.code_sh}='" & set_data.code_sh & "' and {sanad2.code_b}='" & set_data.code_b & "' and {sanad2.code_da}='" & set_data.code_da & "' and {sanad2.code_dy}='" & set_data.code_dy & "' and  {sanad2.salmali}=" & set_data.id_salmali & " and {sanad2.code_s}=" & Val(TextBox1.Text)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = dastor_pardakht
+        Form_gozaresh.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' "درخواست علی الحساب و تنخواه": the funds request of the selected paid-out line, in the layout
+    ''' the settings form stores as formatDarkhastSanad (0 DarkhastAlalhesab, 1 DarkhastAlalhesab2),
+    ''' as Form_sanad_ha1Del prints it.
+    ''' </summary>
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
+        Try
+            If Not LineToPrint() Then Exit Sub
+            Dim dtshar As DataTable = CurrentLine("dae_ch,mab_bas,shomare,vagh,sharh_articl")
+            If dtshar.Rows.Count < 1 Then Exit Sub
+            Dim f As DataTable = SanadTable("select formatDarkhastSanad from samat where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
+            formatDarkhastSanad = If(f.Rows.Count > 0, CInt(Val(f.Rows(0).Item(0).ToString)), 0)
+            Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
+            If formatDarkhastSanad = 0 Then
+                report = New DarkhastAlalhesab
+            ElseIf formatDarkhastSanad = 1 Then
+                report = New DarkhastAlalhesab2
+            Else
+                Exit Sub
+            End If
+            Dim r As DataRow = dtshar.Rows(0)
+            chap_samat = True
+            rep_set.seting(report)
+            report.SetParameterValue("date", Trim(r("dae_ch").ToString))
+            report.SetParameterValue("mab_a", Trim(r("mab_bas").ToString))
+            report.SetParameterValue("mab_h", DateFunction.mablaghorofi(Trim(r("mab_bas").ToString)))
+            report.SetParameterValue("sh_chek", Trim(r("shomare").ToString))
+            report.SetParameterValue("name_b", "")
+            report.SetParameterValue("shobe", "")
+            report.SetParameterValue("shomare", "")
+            report.SetParameterValue("darvagh", Trim(r("vagh").ToString))
+            report.SetParameterValue("babat", Trim(r("sharh_articl").ToString))
+            report.SetParameterValue("sherkat", set_data.name_shercat)
+            report.SetParameterValue("ShSanad", TextBox1.Text.Trim())
+            report.SetParameterValue("dates", TextBox2.Text.Trim())
+            If formatDarkhastSanad = 1 Then report.SetParameterValue("sharh", TextBox3.Text.Trim())
+            Form_gozaresh.CrystalReportViewer1.ReportSource = report
+            Form_gozaresh.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ' Line operations change only a voucher not yet registered, as inserting and deleting do.
+    Private Function LinesEditable() As Boolean
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        If CheckBox2.Checked = True Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        Return Trim(TextBox1.Text) <> "" And DataGridView1.Rows.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' "مرتب کردن ردیف ها براساس مبلغ بدهکاری": the lines are renumbered so the debit lines come
+    ''' first, largest debit first, the others after them in their order. The line numbers r stay the
+    ''' same set; the cost-centre rows (sanad2markazhazine) follow their lines, as they do when a
+    ''' line is inserted.
+    ''' </summary>
+    Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
+        If Not LinesEditable() Then Exit Sub
+        Dim code_s As Integer = CInt(Val(TextBox1.Text))
+        Dim w As String = " code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        Dim lines As DataTable = SanadTable("select r, mab_bad from sanad2 where" & w & " order by r", "@code_s", code_s)
+        Dim keys As New List(Of Integer)
+        For Each l As DataRow In lines.Rows
+            keys.Add(CInt(l("r")))
+        Next
+        Dim order As List(Of DataRow) = lines.Rows.Cast(Of DataRow).OrderByDescending(Function(l) Val(l("mab_bad").ToString)).ThenBy(Function(l) CInt(l("r"))).ToList
+        ' Two steps, through negative numbers, so no two lines share an r on the way.
+        For i As Integer = 0 To order.Count - 1
+            Dim old As Integer = CInt(order(i)("r"))
+            If old = keys(i) Then Continue For
+            For Each t As String In {"sanad2", "sanad2markazhazine"}
+                SanadTable("update " & t & " set r=@nr where r=@r and" & w, "@nr", -keys(i), "@r", old, "@code_s", code_s)
+            Next
+        Next
+        For Each t As String In {"sanad2", "sanad2markazhazine"}
+            SanadTable("update " & t & " set r=-r where r<0 and" & w, "@code_s", code_s)
+        Next
+        db_show()
+        sabt1()
+    End Sub
+
+    ''' <summary>
+    ''' "جابجایی مبلغ بدهکار و بستانکار": the debit and credit amounts of the selected lines (the
+    ''' current line when none is selected) change places; lines made from another document are
+    ''' left as they are, as the difference copy leaves them.
+    ''' </summary>
+    Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
+        If Not LinesEditable() Then Exit Sub
+        Dim rows As New List(Of DataGridViewRow)
+        For Each row As DataGridViewRow In DataGridView1.SelectedRows
+            rows.Add(row)
+        Next
+        If rows.Count = 0 AndAlso DataGridView1.CurrentRow IsNot Nothing Then rows.Add(DataGridView1.CurrentRow)
+        Dim y As Integer = If(DataGridView1.CurrentRow Is Nothing, 0, DataGridView1.CurrentRow.Index)
+        For Each row As DataGridViewRow In rows
+            If Trim(row.Cells(12).Value & "") <> "" Then
+                Pmsgbox.ShowMessage(1, "ردیف فوق بصورت اتوماتیک ایجاد شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Continue For
+            End If
+            SanadTable("update sanad2 set mab_bad=@bad, mab_bas=@bas where r=@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
+                       "@bad", CDec(Val(Replace(row.Cells(6).Value & "", ",", ""))), "@bas", CDec(Val(Replace(row.Cells(5).Value & "", ",", ""))),
+                       "@r", CInt(Val(row.Cells(18).Value & "")), "@code_s", CInt(Val(TextBox1.Text)))
+        Next
+        db_show()
+        Try
+            DataGridView1.CurrentCell = DataGridView1.Rows(y).Cells(1)
+        Catch ex As Exception
+        End Try
+        sabt1()
+    End Sub
+
 End Class
