@@ -2,14 +2,14 @@ Option Compare Text
 Imports System.Data.SqlClient
 
 ' The account review's load routine and the handlers that act on what it shows. The review is a
-' trial balance built as Form_Show_Taraz2 builds its own (sanad_kol, the posted lines of the open
+' trial balance built as Form_Show_Taraz2 builds its own (sanad_kol, the voucher lines of the open
 ' year and unit), with this form's choices: c1 the kind (kol, moein, tafsili 1, tafsili 2, linked),
 ' c2 the linked level (group, one to four), c3 the range by date or voucher number (t1 to t2),
 ' c6 the columns (two, four, six, eight), c7 the voucher state (all, draft, temporary, final), c8
-' which balances (non-zero, zero, all), ch1 to ch3 the opening, temporary-closing and closing
-' vouchers (left out unless ticked, as in the ledgers that copy these boxes). The grid's columns are
-' in the order the ledgers read from Form_MororHesabM: row, code, name, the eight amounts, code_g to
-' code_t2, group, subgroup, level, code_m1 to code_m3.
+' which balances (non-zero, zero, all), ch1 to ch4 the opening, temporary-closing, closing and
+' budget-closing vouchers (left out unless ticked, as in the ledgers that copy these boxes). The
+' grid's columns are in the order the ledgers read from Form_MororHesabM: row, code, name, the
+' eight amounts, code_g to code_t2, group, subgroup, level, code_m1 to code_m3.
 Partial Public Class Form_MororHesab1
 
     ' "تراز زیر مجموعه" narrows the review to the accounts under one row (ShartZirk, its values here).
@@ -62,6 +62,8 @@ Partial Public Class Form_MororHesab1
         If Not ch1.Checked Then w &= " and (" & s & "noe_atf<>N'سند افتتاحیه' or " & s & "noe_atf is null) and (" & s & "noe_atf<>N'سند افتتاحيه' or " & s & "noe_atf is null) "
         If Not ch2.Checked Then w &= " and (" & h & "noe<>1 or " & h & "noe is null) "
         If Not ch3.Checked Then w &= " and (" & h & "noe<>2 or " & h & "noe is null) "
+        ' Budget closing lines are marked so by Form_bastan_hasabKhB.
+        If Not ch4.Checked Then w &= " and (" & s & "noe_atf<>N'بستن بودجه ای' or " & s & "noe_atf is null) "
         w &= zirk
 
         Dim kod As String, nam As String, goroh As String, sotoonha As String, az As String
@@ -146,7 +148,7 @@ Partial Public Class Form_MororHesab1
     End Sub
 
     ''' <summary>A changed choice shows at once in a review already loaded.</summary>
-    Private Sub Sharayet_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1.SelectedIndexChanged, c2.SelectedIndexChanged, c6.SelectedIndexChanged, c7.SelectedIndexChanged, c8.SelectedIndexChanged, ch1.CheckedChanged, ch2.CheckedChanged, ch3.CheckedChanged
+    Private Sub Sharayet_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1.SelectedIndexChanged, c2.SelectedIndexChanged, c6.SelectedIndexChanged, c7.SelectedIndexChanged, c8.SelectedIndexChanged, ch1.CheckedChanged, ch2.CheckedChanged, ch3.CheckedChanged, ch4.CheckedChanged
         ' The level applies to the linked review only.
         c2.Enabled = c1.SelectedIndex = 4
         If GridEX1.DataSource IsNot Nothing Then db_show()

@@ -47,4 +47,10 @@ Partial Public Class Form_sanad_ha1Del
         If Not IsNumeric(e.KeyChar) And e.KeyChar <> vbBack Then e.KeyChar = Chr(0)
     End Sub
 
+    ' As Form_soratvazyat does when it moves to the date, the date is selected on entry so typing
+    ' replaces it.
+    Private Sub TextBox2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Enter
+        TextBox2.SelectAll()
+    End Sub
+
 End Class
