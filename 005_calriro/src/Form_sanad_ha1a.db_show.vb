@@ -82,8 +82,8 @@ Partial Public Class Form_sanad_ha1a
                 TextBox2.Text = Trim(r("date_s").ToString)
                 TextBox3.Text = Trim(r("sharh").ToString)
                 If dt1.Columns.Contains("Atf") Then TextboxX_fensaro1.Text = Trim(r("Atf").ToString)
-                CheckBox2.Checked = Val(r("sabt_m").ToString) <> 0
-                CheckBox3.Checked = Val(r("sabt_g").ToString) <> 0
+                CheckBox2.Checked = Bit(r("sabt_m"))
+                CheckBox3.Checked = Bit(r("sabt_g"))
                 If dt1.Columns.Contains("SabtKonandeh") Then SabtKonandeh = r("SabtKonandeh").ToString.Trim
                 If dt1.Columns.Contains("Creator") Then Creator = r("Creator").ToString.Trim
                 Try
@@ -92,7 +92,7 @@ Partial Public Class Form_sanad_ha1a
                 End Try
                 ComboBox1.Enabled = Not CheckBox2.Checked
                 db_show()
-                CheckBox1.Checked = Val(r("taraz").ToString) <> 0
+                CheckBox1.Checked = Bit(r("taraz"))
             Else
                 reset()
                 id = 0
@@ -258,4 +258,10 @@ Partial Public Class Form_sanad_ha1a
     Private Sub SaveToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveToolStripButton.Click
         sabt()
     End Sub
+    ' The voucher's flags are bit columns: True/False (or 1/0 from older rows), empty when null.
+    Private Shared Function Bit(ByVal v As Object) As Boolean
+        If v Is Nothing OrElse IsDBNull(v) Then Return False
+        If TypeOf v Is Boolean Then Return CBool(v)
+        Return Val(v.ToString) <> 0 Or String.Equals(Trim(v.ToString), "True", StringComparison.OrdinalIgnoreCase)
+    End Function
 End Class
