@@ -142,4 +142,118 @@ Partial Public Class Form_tarif_hasab
         End Try
     End Sub
 
+    ' ---- after the same form of Miritor (its twin Form_tarif_hasab) ----
+
+    ''' <summary>"فیلتر - F3": the account search.</summary>
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+        Form_Search_Hesab.ShowDialog()
+    End Sub
+
+    ''' <summary>"چاپ - F6": the accounts of the open level (groups, kol of the chosen group, moein of
+    ''' the chosen kol, tafsili of the chosen moein); the second tafsili level prints nothing.</summary>
+    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
+        print()
+    End Sub
+
+    Private Sub print()
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim table As String, parents As String = ""
+        Select Case TabControl1.SelectedTab.Name
+            Case "TabItem1" : report = New Miritor.groh_hesabha : table = "goroh_hasab"
+            Case "TabItem2" : report = New Miritor.hesab_kol : table = "kol_hasab" : parents = " and {kol_hasab.code_g}=" & code_g
+            Case "TabItem3" : report = New Miritor.hesab_moein : table = "moein_hasab" : parents = " and {moein_hasab.code_g}=" & code_g & " and {moein_hasab.code_k}=" & code_k
+            Case "TabItem5" : report = New Miritor.hesab_tafsily : table = "tafsili_hasab" : parents = " and {tafsili_hasab.code_g}=" & code_g & " and {tafsili_hasab.code_k}=" & code_k & " and {tafsili_hasab.code_m}=" & code_m
+            Case Else : Exit Sub
+        End Select
+        rep_set.seting(report)
+        report.SetParameterValue("tarikh", date_roze)
+        report.SetParameterValue("name_sh", name_shercat)
+        report.RecordSelectionFormula = "{" & table & ".salmali}=" & id_salmali & parents & " and {" & table & ".code_a}='" & code_a & "' and {" & table & ".code_sh}='" & code_sh & "' and {" & table & ".code_b}='" & code_b & "' and {" & table & ".code_da}='" & code_da & "' and {" & table & ".code_dy}='" & code_dy & "'"
+        Form_gozaresh.CrystalReportViewer1.ReportSource = report
+        Form_gozaresh.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The code box: the account with the typed code at the open level shows its name, description,
+    ''' nature, ceiling, budget code, credit and expense kinds (as the lists' CellEnter show them), or
+    ''' those boxes empty when there is none.
+    ''' </summary>
+    Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX1.TextChanged
+        ' The ceiling box is declared but not made on this form; it is filled where it exists.
+        Dim sagf As Control = TextboxX_chekad1
+        If sagf IsNot Nothing Then sagf.Text = ""
+        If TabControl1.SelectedTab Is Nothing Then Exit Sub
+        If TextBoxX1.Text = "" Then
+            TextBoxX2.Text = "" : TextBoxX13.Text = "" : ComboBoxEx1.Text = "" : ComboBoxEx3.Text = "" : CheckBoxX7.Checked = False
+        End If
+        Dim tab As String = TabControl1.SelectedTab.Name
+        Dim sql As String
+        Select Case tab
+            Case "TabItem1" : sql = "select name_g,sharh,noe_h from goroh_hasab where code_g=@code"
+            Case "TabItem2" : sql = "select name_k,sharh,mahiat_h as maheat_h,0 as g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from kol_hasab where code_k=@code and code_g=@g and salmali=@salmali"
+            Case "TabItem3" : sql = "select name_m,sharh,maheat_h,g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from moein_hasab where code_m=@code and code_k=@k and code_g=@g and salmali=@salmali"
+            Case "TabItem5" : sql = "select name_t,sharh,maheat_h,g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from tafsili_hasab where code_t=@code and code_m=@m and code_k=@k and code_g=@g and salmali=@salmali"
+            Case "TabItem22" : sql = "select name_t2,sharh,maheat_h,g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from tafsili_hasab2 where code_t2=@code and code_t=@t and code_m=@m and code_k=@k and code_g=@g and salmali=@salmali"
+            Case Else : Exit Sub
+        End Select
+        Dim dt As New DataTable
+        Try
+            Using cmd As New System.Data.SqlClient.SqlCommand(sql & " and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+                cmd.Parameters.AddWithValue("@code", Val(TextBoxX1.Text))
+                cmd.Parameters.AddWithValue("@g", Val(code_g))
+                cmd.Parameters.AddWithValue("@k", Val(code_k))
+                cmd.Parameters.AddWithValue("@m", Val(code_m))
+                cmd.Parameters.AddWithValue("@t", Val(code_t))
+                cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+                AddKeyParameters(cmd)
+                Using da As New System.Data.SqlClient.SqlDataAdapter(cmd)
+                    da.Fill(dt)
+                End Using
+            End Using
+        Catch ex As Exception
+        End Try
+        Dim found As Boolean = dt.Rows.Count > 0
+        Dim r As DataRow = If(found, dt.Rows(0), Nothing)
+        TextBoxX2.Text = If(found, Trim(r(0).ToString), "")
+        TextBoxX13.Text = If(found, Trim(r(1).ToString), "")
+        If tab = "TabItem1" Then
+            ComboBoxEx1.Text = If(found, Trim(r(2).ToString), "")
+            TextBoxX14.Text = ""
+            Exit Sub
+        End If
+        If found Then
+            ComboBoxEx3.Text = Trim(r("maheat_h").ToString)
+            CheckBoxX7.Checked = Val(r("g_fahal").ToString) <> 0
+            TextBoxX14.Text = Trim(r("code_boje").ToString)
+            If sagf IsNot Nothing Then sagf.Text = Trim(r("Sagf").ToString)
+        Else
+            ' A new tafsili account starts with the first nature, as its reset gives it.
+            ComboBoxEx3.Text = If(tab = "TabItem5" Or tab = "TabItem22", Trim(ComboItem9.Text), "")
+            CheckBoxX7.Checked = False
+            TextBoxX14.Text = ""
+        End If
+        Try
+            ComboBoxEx4.SelectedIndex = If(found, CInt(Val(r("NoeEtebar").ToString)), 0)
+            ComboBoxEx5.SelectedIndex = If(found, CInt(Val(r("NoeMasraf").ToString)), 0)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>F6 prints and F3 searches from the code and search boxes (the form's KeyDown has
+    ''' Esc, F2, F4 and F5); a code of 0 is emptied.</summary>
+    Private Sub TextBoxX1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX1.KeyUp, TextBoxX6.KeyUp, TextBoxX5.KeyUp, ComboBoxEx3.KeyUp
+        If e.KeyCode = Keys.F6 Then print()
+        If e.KeyCode = Keys.F3 Then Form_Search_Hesab.ShowDialog()
+        If sender Is TextBoxX1 AndAlso Val(TextBoxX1.Text) = 0 Then TextBoxX1.Clear()
+        If sender Is ComboBoxEx3 AndAlso Trim(ComboBoxEx3.Text) = "" Then ComboBoxEx3.Text = Trim(ComboItem9.Text)
+    End Sub
+
+    ''' <summary>On the kol and moein tabs the nature never stays blank: it goes back to the first one.</summary>
+    Private Sub ComboBoxEx3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEx3.TextChanged
+        If TabControl1.SelectedTab Is Nothing Then Exit Sub
+        If (TabControl1.SelectedTab.Name = "TabItem2" Or TabControl1.SelectedTab.Name = "TabItem3") AndAlso Trim(ComboBoxEx3.Text) = "" Then
+            ComboBoxEx3.Text = Trim(ComboItem9.Text)
+        End If
+    End Sub
+
 End Class
