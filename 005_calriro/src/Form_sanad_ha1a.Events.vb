@@ -474,4 +474,14 @@ Partial Public Class Form_sanad_ha1a
         TextBox2.SelectAll()
     End Sub
 
+    ''' <summary>"سند هزینه قطعی فرمت n" (Load names the format): the expense voucher of a posted
+    ''' voucher, as the statement forms print it through print_SanadHazine.</summary>
+    Private Sub سندهزینهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندهزینهToolStripMenuItem.Click
+        If CheckBox2.Checked = False Then
+            Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            Exit Sub
+        End If
+        print_SanadHazine(False)
+    End Sub
+
 End Class
