@@ -9,7 +9,8 @@ Partial Public Class Form_tarif_hasab
     Inherits System.Windows.Forms.Form
 
 
-    Friend WithEvents TextboxX_chekad1 As chekadTexbox.TextboxX_chekad
+    ' The ceiling box (Sagf) the designer makes as TextboxX_fensaro1, under its other name (New joins them).
+    Friend WithEvents TextboxX_chekad1 As Global.calriro.fensaroTexbox.TextboxX_fensaro
 
 
     Private Sub ComboBoxEx2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxEx2.SelectedIndexChanged

@@ -179,9 +179,7 @@ Partial Public Class Form_tarif_hasab
     ''' those boxes empty when there is none.
     ''' </summary>
     Private Sub TextBoxX1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX1.TextChanged
-        ' The ceiling box is declared but not made on this form; it is filled where it exists.
-        Dim sagf As Control = TextboxX_chekad1
-        If sagf IsNot Nothing Then sagf.Text = ""
+        TextboxX_chekad1.Text = ""
         If TabControl1.SelectedTab Is Nothing Then Exit Sub
         If TextBoxX1.Text = "" Then
             TextBoxX2.Text = "" : TextBoxX13.Text = "" : ComboBoxEx1.Text = "" : ComboBoxEx3.Text = "" : CheckBoxX7.Checked = False
@@ -225,7 +223,7 @@ Partial Public Class Form_tarif_hasab
             ComboBoxEx3.Text = Trim(r("maheat_h").ToString)
             CheckBoxX7.Checked = Val(r("g_fahal").ToString) <> 0
             TextBoxX14.Text = Trim(r("code_boje").ToString)
-            If sagf IsNot Nothing Then sagf.Text = Trim(r("Sagf").ToString)
+            TextboxX_chekad1.Text = Trim(r("Sagf").ToString)
         Else
             ' A new tafsili account starts with the first nature, as its reset gives it.
             ComboBoxEx3.Text = If(tab = "TabItem5" Or tab = "TabItem22", Trim(ComboItem9.Text), "")

@@ -100,6 +100,7 @@ Partial Public Class Form_tarif_hasab
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        TextboxX_chekad1 = TextboxX_fensaro1
     End Sub
 
     'Form overrides dispose to clean up the component list.
