@@ -6091,31 +6091,55 @@ WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
           AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
 GO
 
--- Payroll voucher lines of month @sal/@mah for the village @code_da/@code_dy (M_Frm_As_Asnad_Riz
--- groups them by account): each pay result of the month on the account of its benefit (debit),
--- deduction (credit) or employer obligation (debit); @code_estekhdam 0 takes every employment type.
-CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @sal int, @code_estekhdam int, @mah int)
+-- Payroll voucher of employment type @code_estekhdam for month @sal/@mah of the village @code_da/@code_dy,
+-- one line per pay result (M_Frm_As_Asnad_Riz.db_show sums them per account and keeps the net side;
+-- its checks before the call name the accounts used: p_ep_hasab for each person's net pay, p_shobe for
+-- the organisations). The accounts of benefits, deductions, loans and employer obligations are those set
+-- per employment type (*_estekhdam_hesab, as the bonus voucher reads p_mazaya_estekhdam_hesab), found by
+-- the name the calculation stores in name_amalkar. noe2 orders the lines: 1 benefits (debit),
+-- 2 deductions and loans (credit), 3 employer obligations (debit), 4 the same owed to their organisation's
+-- branch (credit), 5 net pay to each person's payable account (credit, row sum_daryafti).
+CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @code_estekhdam int, @sal int, @mah int)
 RETURNS table AS RETURN (
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
        h.magdar AS bad, 0 AS bas, 1 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
-     INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+     INNER JOIN dbo.p_mazaya_estekhdam_hesab AS e ON e.name_mazaya = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
 UNION ALL
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
-       0 AS bad, h.magdar AS bas, 2 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
-     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+     INNER JOIN dbo.p_kosorat_estekhdam_hesab AS e ON e.name_kosorat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
 UNION ALL
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
-       h.magdar AS bad, 0 AS bas, 3 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, 0, N'0', N'0', 0, 0, 0,
+       0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_vam_estekhdam_hesab AS e ON e.name_vam = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+UNION ALL
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       h.magdar, 0, 3, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_taahodat_estekhdam_hesab AS e ON e.name_taahodat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+UNION ALL
+SELECT (SELECT TOP (1) x.[code_g] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_k] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_m] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_t] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_t2] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_v1] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_v2] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), 0, 0, 0,
+       0, h.magdar, 4, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
      INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam))
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND h.name_amalkar IN (SELECT e.name_taahodat FROM dbo.p_taahodat_estekhdam_hesab AS e WHERE e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy)
+UNION ALL
+SELECT p.code_ghp, p.code_khp, p.code_mhp, p.code_thp, p.code_t2hp, CAST(p.code_V1hp AS nvarchar(50)), CAST(p.code_V2hp AS nvarchar(50)), 0, 0, 0,
+       0, h.magdar, 5, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_ep_hasab AS p ON p.code_p = h.code_p AND p.code_a = h.code_a AND p.code_sh = h.code_sh AND p.code_b = h.code_b AND p.code_da = h.code_da AND p.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah AND h.noe_amalkar = 'sum_daryafti')
 GO
 
 -- ---------------------------------------------------------------------------------------------
@@ -6645,17 +6669,18 @@ SELECT b.*
 FROM dbo.[p_sanavat_estekhdam_hesab] AS b
 GO
 
+-- An organisation with its branch (p_shobe, by code_shobe): the branch's name, number and account.
 CREATE VIEW [dbo].[p_sazeman_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [code_g],
-       CAST(NULL AS int) AS [code_k],
-       CAST(NULL AS int) AS [code_m],
-       CAST(NULL AS int) AS [code_t],
-       CAST(NULL AS int) AS [code_t2],
-       CAST(NULL AS nvarchar(50)) AS [code_v1],
-       CAST(NULL AS nvarchar(50)) AS [code_v2],
+       (SELECT TOP (1) x.[code_g] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_g],
+       (SELECT TOP (1) x.[code_k] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_k],
+       (SELECT TOP (1) x.[code_m] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_m],
+       (SELECT TOP (1) x.[code_t] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t],
+       (SELECT TOP (1) x.[code_t2] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t2],
+       (SELECT TOP (1) x.[code_v1] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_v1],
+       (SELECT TOP (1) x.[code_v2] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_v2],
        (SELECT TOP (1) x.[name_shobe] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       (SELECT TOP (1) x.[shomare_shobe] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_sazeman] AS b
 GO
 
