@@ -1089,7 +1089,18 @@ CREATE TABLE [dbo].[Fish] (
     [IdSanad] int NULL,
     [Date] char(10) NULL,
     [CodeMeli] nvarchar(10) NULL,
-    [vosol] int NULL
+    [vosol] int NULL,
+    [MablageFish] numeric(18, 0) NULL,
+    [ShomareFish] nvarchar(50) NULL,
+    [DateFish] nvarchar(10) NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [VarizKOnan] nvarchar(200) NULL,
+    [Sharh] nvarchar(500) NULL,
+    [Tel] nvarchar(50) NULL
 )
 GO
 
@@ -1501,7 +1512,12 @@ CREATE TABLE [dbo].[moshakhasatChapFish] (
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
-    [code_da] char(10) NULL
+    [code_da] char(10) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
 )
 GO
 
@@ -1834,7 +1850,10 @@ CREATE TABLE [dbo].[p_av_moarefi_Eydi] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -2302,7 +2321,9 @@ CREATE TABLE [dbo].[p_bank] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -2920,7 +2941,10 @@ CREATE TABLE [dbo].[p_Eydi_estekhdam_hesab] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -4395,7 +4419,14 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [id] int IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
-    [RSanad] int NULL DEFAULT ((0))
+    [RSanad] int NULL DEFAULT ((0)),
+    [code_gd] int NULL,
+    [code_kd] int NULL,
+    [code_md] int NULL,
+    [code_td] int NULL,
+    [code_t2d] int NULL,
+    [code_goroh_d] int NULL,
+    [code_zirgoroh_d] int NULL
 )
 GO
 
@@ -4832,7 +4863,8 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe] (
     [IdAvarez] numeric(18, 0) NULL,
     [flag] bit NULL,
     [Mohlat] nvarchar(50) NULL,
-    [Message] nvarchar(50) NULL
+    [Message] nvarchar(50) NULL,
+    [IdSalMali] int NULL
 )
 GO
 
@@ -4856,7 +4888,8 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
     [Address] nvarchar(500) NULL,
     [DateDaryaft] nvarchar(10) NULL,
     [FishDaryaft] nvarchar(50) NULL,
-    [SharheDaftareDaryaft] nvarchar(500) NULL
+    [SharheDaftareDaryaft] nvarchar(500) NULL,
+    [IdSalMali] int NULL
 )
 GO
 
@@ -4893,6 +4926,137 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
     [sharh] nvarchar(500) NULL,
     [flag] bit NULL,
     [Gheyrefaal] int NULL
+)
+GO
+
+-- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
+-- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
+-- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
+-- Khosusiat; KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on).
+CREATE TABLE [dbo].[H_Table_ParvaneForm] (
+    [code_dy] nvarchar(50) NOT NULL,
+    [NameForm] nvarchar(200) NOT NULL,
+    [CodeMeli] nvarchar(10) NOT NULL,
+    [Id] numeric(18, 0) NOT NULL,
+    [Date] nvarchar(10) NULL,
+    [Idkhanevar] int NULL,
+    [IdShakh] int NULL,
+    [IdZamin] int NULL,
+    [NameShakhs] nvarchar(50) NULL,
+    [FamiliShakhs] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [FileWord] image NULL,
+    [Noe] int NOT NULL DEFAULT ((0)),
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_H_Table_ParvaneForm] PRIMARY KEY CLUSTERED ([code_dy], [NameForm], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_MohasebeFardi] (
+    [code_dy] nvarchar(50) NOT NULL,
+    [Id] numeric(18, 0) NOT NULL,
+    [CodeKhanevar] int NULL,
+    [IdShaksh] int NULL,
+    [NameShaksh] nvarchar(200) NULL,
+    [Avarez] smallint NULL,
+    [Noe] smallint NULL,
+    [NoeSayer] smallint NULL,
+    [ToleHesar] numeric(6, 0) NULL,
+    [DateAvarez] nvarchar(10) NULL,
+    [Sharh] nvarchar(200) NULL,
+    [Mab] numeric(18, 0) NULL,
+    [ZaribAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [DarsadTakhpiph] decimal(6, 2) NOT NULL DEFAULT ((0)),
+    [Takhpiph] numeric(25, 0) NOT NULL DEFAULT ((0)),
+    [Dasti] bit NOT NULL DEFAULT ((0)),
+    [Zavabet] smallint NOT NULL DEFAULT ((0)),
+    [NoePisamagi] smallint NOT NULL DEFAULT ((0)),
+    [ZavabetP] smallint NOT NULL DEFAULT ((0)),
+    [ToleHesarP] decimal(6, 2) NOT NULL DEFAULT ((0)),
+    [MabP] numeric(18, 0) NOT NULL DEFAULT ((0)),
+    [MohatPay] nvarchar(10) NOT NULL DEFAULT (''),
+    [Shart_T] nvarchar(50) NULL,
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Table_AR_MohasebeFardi] PRIMARY KEY CLUSTERED ([code_dy], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ArzeshMamelat] (
+    [Id] smallint NOT NULL,
+    [GrohRosta] smallint NULL,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL,
+    [Mab] decimal(18, 0) NULL,
+    [DateAs] nvarchar(10) NULL,
+    [DateTa] nvarchar(10) NULL,
+    [TAsArzMabar] int NOT NULL DEFAULT ((0)),
+    [TTaArzMabar] int NOT NULL DEFAULT ((0)),
+    [TZaArzMabar] numeric(18, 2) NOT NULL DEFAULT ((0)),
+    [TAsArzMabar2] int NOT NULL DEFAULT ((0)),
+    [TTaArzMabar2] int NOT NULL DEFAULT ((0)),
+    [TZaArzMabar2] numeric(18, 2) NOT NULL DEFAULT ((0)),
+    [code_dy] nvarchar(50) NOT NULL DEFAULT (''),
+    [Flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zarayeb] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [NoeGroh] smallint NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [DateAs] nchar(10) NULL,
+    [DateTa] nchar(10) NULL,
+    [Shath] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Table_ER_Zarayeb] PRIMARY KEY CLUSTERED ([IdZ], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebList] (
+    [Id] smallint NOT NULL,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL,
+    [Active] bit NOT NULL DEFAULT ((1)),
+    [Flag] bit NULL DEFAULT ((0)),
+    [Khosusiat] int NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Table_ER_ZarayebList] PRIMARY KEY CLUSTERED ([Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebParvaneQ] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [Karbari] smallint NULL,
+    [Tabage] nvarchar(100) NULL,
+    [DateAs] nvarchar(10) NULL,
+    [DateTa] nvarchar(10) NULL,
+    [Darsad] numeric(5, 2) NULL,
+    [Zarib] numeric(5, 2) NULL,
+    [ArzeMabarAz] numeric(5, 2) NULL,
+    [ArzeMabarTa] numeric(5, 2) NULL,
+    [Sharh] nvarchar(500) NULL,
+    [code_dy] nvarchar(50) NOT NULL DEFAULT (''),
+    [KarbariQ] smallint NULL,
+    CONSTRAINT [PK_Table_ER_ZarayebParvaneQ] PRIMARY KEY CLUSTERED ([IdZ], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZaribTadilSayer] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [NoeGroh] smallint NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [DateAs] nchar(10) NULL,
+    [DateTa] nchar(10) NULL,
+    [Shath] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Table_ER_ZaribTadilSayer] PRIMARY KEY CLUSTERED ([IdZ], [Id])
 )
 GO
 
@@ -5496,25 +5660,16 @@ CREATE TABLE [dbo].[d_vorod_show] (
 )
 GO
 
-CREATE TABLE [dbo].[daftar_asnad_daryaftani_show_max_bank] (
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [vaziat] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [r] int NULL,
-    [name_h_bank] nvarchar(200) NULL,
-    [name_vabste_hesabentazami] nvarchar(200) NULL,
-    [date_daryaft] nvarchar(10) NULL,
-    [name_bank_shobe] nvarchar(200) NULL,
-    [date_chek_asli] nvarchar(10) NULL
-)
+-- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
+-- (daryaft2), its state (vaziat), bank and dates; date_d, the date its latest stage is filtered on, is
+-- the date it was received.
+CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
+SELECT d.sh_chek, d.sh_jari, d.mablag_chek, d.salmali, d.vaziat, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.date_chek, d.r,
+       d.name_bank AS name_h_bank, CAST(NULL AS nvarchar(200)) AS name_vabste_hesabentazami, d.date_daryaft,
+       d.name_bank AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
+       d.id, d.code_d, d.noe_chek, d.shomare_parvand, d.saheb_chek, d.SharhChek
+FROM dbo.daryaft2 AS d
+WHERE d.mablag_chek > 0
 GO
 
 CREATE TABLE [dbo].[daftar_atabarat] (
@@ -5628,135 +5783,92 @@ CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
 )
 GO
 
-CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
-    [code_estekhdam] nvarchar(50) NULL,
-    [noe_estekhdam] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
+-- The employment types each work item (p_av_karkard_khososiat) is defined for.
+CREATE VIEW [dbo].[p_karkard_estekhdam_show] AS
+SELECT DISTINCT b.code_estekhdam,
+       (SELECT TOP (1) e.noe_estekhdam FROM dbo.p_estekhdam AS e WHERE e.code_estekhdam = b.code_estekhdam AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy) AS noe_estekhdam,
+       b.name_karkard, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_av_karkard_khososiat AS b
 GO
 
-CREATE TABLE [dbo].[p_max_sal_soderEydi] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Eydi] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_Eydi per employment type in p_av_Eydi_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodereydi] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Eydi, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_Eydi_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Eydi_khososiat AS x WHERE x.name_Eydi = k.name_Eydi AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_sal_sodermazaya] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_mazaya] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_mazaya per employment type in p_av_mazaya_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodermazaya] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_mazaya, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_mazaya_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_mazaya_khososiat AS x WHERE x.name_mazaya = k.name_mazaya AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_sal_sodersanavat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Sanavat] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_Sanavat per employment type in p_av_Sanavat_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodersanavat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Sanavat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_Sanavat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Sanavat_khososiat AS x WHERE x.name_Sanavat = k.name_Sanavat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_karkard] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_karkard per employment type in p_av_karkard_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_karkard] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_karkard, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_karkard_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_karkard_khososiat AS x WHERE x.name_karkard = k.name_karkard AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_kosorat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_kosorat] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_kosorat per employment type in p_av_kosorat_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_kosorat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_kosorat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_kosorat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_kosorat_khososiat AS x WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_taahodat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_taahodat] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_taahodat per employment type in p_av_taahodat_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_taahodat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_taahodat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_taahodat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_taahodat_khososiat AS x WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_vam] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_vam] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_vam per employment type in p_av_vam_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_vam] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_vam, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_vam_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_vam_khososiat AS x WHERE x.name_vam = k.name_vam AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_morakhasi_khososiat_show] (
-    [sale_ejra] nvarchar(50) NULL,
-    [mahe_ejra] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [moaser_bazkharid] nvarchar(50) NULL,
-    [estegrar] nvarchar(50) NULL,
-    [geyre_faal] bit NULL,
-    [adame_sodore_mojavez] nvarchar(50) NULL,
-    [ejaze_pish_estefade] nvarchar(50) NULL,
-    [morakhasi_bedune_hogug] nvarchar(50) NULL,
-    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [zakhire] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [mande_sabet] int NULL,
-    [mande_rooz] int NULL,
-    [mande_saat] int NULL,
-    [mande_dagige] int NULL,
-    [entegale_kol] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL
-)
+-- Each leave rule (p_av_morakhasi_khososiat) with the name of its leave type.
+CREATE VIEW [dbo].[p_morakhasi_khososiat_show] AS
+SELECT b.*,
+       (SELECT TOP (1) m.name_karkard FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_karkard
+FROM dbo.p_av_morakhasi_khososiat AS b
 GO
 
-CREATE TABLE [dbo].[p_morakhasi_mojavez_show] (
-    [shomare] int NULL,
-    [Tarikh] nvarchar(10) NULL,
-    [code_p] nvarchar(20) NULL,
-    [name_p] nvarchar(250) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [start_date] nvarchar(10) NULL,
-    [end_date] nvarchar(10) NULL,
-    [sub_hh] nvarchar(50) NULL,
-    [sub_mm] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [jam_rooz] numeric(18, 0) NULL,
-    [in_date] nvarchar(10) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL,
-    [start_hh] nvarchar(50) NULL,
-    [start_mm] nvarchar(50) NULL,
-    [end_hh] nvarchar(50) NULL,
-    [end_mm] nvarchar(50) NULL,
-    [sh_hokm] nvarchar(50) NULL,
-    [mabna] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [code_estakhdam] nvarchar(50) NULL
-)
+-- Each leave permit (p_av_morakhasi_mojavez) with the person and employment type of its decree
+-- (sh_hokm), the leave type's name and unit (mabna), its rule's ceilings and reserves, and the hours
+-- and minutes (sub_hh, sub_mm; sub_to_min in all) between its start and end time.
+CREATE VIEW [dbo].[p_morakhasi_mojavez_show] AS
+SELECT b.shomare, b.Tarikh, (SELECT TOP (1) h.code_p FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AS code_p,
+       (SELECT TOP (1) e.name_p + ' ' + e.family_p FROM dbo.p_etlate_persnel AS e WHERE e.code_p = (SELECT TOP (1) h.code_p FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy) AS name_p,
+       (SELECT TOP (1) m.name_karkard FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_karkard,
+       b.start_date, b.end_date, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) / 60 AS sub_hh, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) % 60 AS sub_mm, b.salmali, b.jam_rooz, b.in_date, b.code_morakhasi, b.code_khososiat,
+       b.start_hh, b.start_mm, b.end_hh, b.end_mm, b.sh_hokm,
+       (SELECT TOP (1) m.megyas FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS mabna,
+       (SELECT TOP (1) k.sagfe_m_rooz FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_rooz, (SELECT TOP (1) k.sagfe_m_saat FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_saat, (SELECT TOP (1) k.sagfe_m_dagige FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_dagige,
+       (SELECT TOP (1) k.zakhire_m_rooz FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_rooz, (SELECT TOP (1) k.zakhire_m_saat FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_saat, (SELECT TOP (1) k.zakhire_m_dagige FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_dagige,
+       (SELECT TOP (1) h.code_estakhdam FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AS code_estakhdam, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) AS sub_to_min, b.Sabt, b.flag, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_av_morakhasi_mojavez AS b
 GO
 
-CREATE TABLE [dbo].[p_sale_mali_show] (
-    [name] nvarchar(200) NULL,
-    [shoro] nvarchar(10) NULL,
-    [payan] nvarchar(10) NULL,
-    [code_sale_gabl] nvarchar(50) NULL,
-    [name_sale_gabl] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- Each fiscal year of the payroll (p_sal_mali) with the name of the year before it.
+CREATE VIEW [dbo].[p_sale_mali_show] AS
+SELECT b.name, b.shoro, b.payan, b.code_sale_gabl,
+       (SELECT TOP (1) x.name FROM dbo.p_sal_mali AS x WHERE CAST(x.code AS nvarchar(50)) = b.code_sale_gabl AND x.code_a = b.code_a AND x.code_sh = b.code_sh AND x.code_b = b.code_b AND x.code_da = b.code_da AND x.code_dy = b.code_dy) AS name_sale_gabl,
+       b.code, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_sal_mali AS b
 GO
 
 CREATE TABLE [dbo].[shahr_maliat] (
@@ -5792,24 +5904,22 @@ CREATE TABLE [dbo].[test_moror_dastachek] (
 )
 GO
 
-CREATE TABLE [dbo].[View_AR_Blok_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [NameBoluk] nvarchar(200) NULL,
-    [Gheyrefaal] int NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- Each sub-block (Table_AR_ZirBlok) with the name of its block (Table_AR_Blok, by CodeBoluk).
+CREATE VIEW [dbo].[View_AR_Blok_ZirBlok] AS
+SELECT z.name, z.id, z.CodeBoluk,
+       (SELECT TOP (1) b.name FROM dbo.Table_AR_Blok AS b WHERE CAST(b.id AS nvarchar(50)) = z.CodeBoluk AND b.code_dy = z.code_dy) AS NameBoluk,
+       z.Gheyrefaal, z.code_dy
+FROM dbo.Table_AR_ZirBlok AS z
 GO
 
-CREATE TABLE [dbo].[View_Khanevae_Adavat] (
-    [IdAavat] int NULL,
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
+-- Each tool (Table_ER_Adavat) with its owner: Bravara stores the owner's person id in name and the
+-- household in LastName (as Table_AR_Avaledore does); the person's row gives the rest.
+CREATE VIEW [dbo].[View_Khanevae_Adavat] AS
+SELECT a.id AS IdAavat, f.CodeKhanevar, f.id, f.Sarparast, f.CodeMelli,
+       (SELECT TOP (1) h.Address FROM dbo.Table_ER_Khanevar AS h WHERE h.id = f.CodeKhanevar AND h.code_dy = f.code_dy) AS Address,
+       f.name, f.LastName, a.code_dy
+FROM dbo.Table_ER_Adavat AS a
+     INNER JOIN dbo.Table_ER_Khanevar_Afrad AS f ON CAST(f.id AS nvarchar(200)) = a.name AND CAST(f.CodeKhanevar AS nvarchar(200)) = a.LastName AND f.code_dy = a.code_dy
 GO
 
 -- Views the code reads but never creates or writes, written from their callers where the

@@ -1661,3 +1661,13 @@ GO
 CREATE VIEW [dbo].[forosh_amval_show] AS SELECT        forosh_amval.date_f, forosh_amval.sh_amval, forosh_amval.mab, forosh_amval.sh_soratjalase, forosh_amval.sharh, g_anbar.code_k, NULL AS [code_g_k], NULL AS [code_m_k],      g_anbar.name2, forosh_amval.code_f, g_anbar.vahad, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.salmali, '0' AS code_k_m,'0' AS  code_m_m,'0' AS  code_k_t,'0' AS  code_m_t,NULL AS [noe]  FROM            forosh_amval INNER JOIN     g_anbar ON forosh_amval.sh_amval = g_anbar.sh_amval AND g_anbar.noe = 'b' UNION SELECT        forosh_amval_1.date_f, forosh_amval_1.sh_amval, forosh_amval_1.mab, forosh_amval_1.sh_soratjalase, forosh_amval_1.sharh, mojode_aval_dore_amval.code_k,    mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, forosh_amval_1.code_f, mojode_aval_dore_amval.vahad,    mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.salmali, '0' AS code_k_m, '0' AS code_m_m, '0' AS code_k_t, '0' AS code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_1 INNER JOIN      mojode_aval_dore_amval ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval UNION SELECT        forosh_amval_2.date_f, forosh_amval_2.sh_amval, forosh_amval_2.mab, forosh_amval_2.sh_soratjalase, forosh_amval_2.sharh, mojode_aval_dore_amval_vahedha_show.code_k,   mojode_aval_dore_amval_vahedha_show.code_k_g, mojode_aval_dore_amval_vahedha_show.code_k_k, mojode_aval_dore_amval_vahedha_show.name_k, forosh_amval_2.code_f,     mojode_aval_dore_amval_vahedha_show.vahad, mojode_aval_dore_amval_vahedha_show.code_a, mojode_aval_dore_amval_vahedha_show.name_a,      mojode_aval_dore_amval_vahedha_show.salmali, mojode_aval_dore_amval_vahedha_show.code_k_m, mojode_aval_dore_amval_vahedha_show.code_m_m,   mojode_aval_dore_amval_vahedha_show.code_k_t, mojode_aval_dore_amval_vahedha_show.code_m_t,NULL AS [noe] FROM            forosh_amval AS forosh_amval_2 INNER JOIN    mojode_aval_dore_amval_vahedha_show ON forosh_amval_2.sh_amval = mojode_aval_dore_amval_vahedha_show.sh_amval
 GO
 
+-- Receipts and payments whose accounting voucher holds their lines (sanad2 lines carry the document's
+-- kind in noe_atf and its number in sh_atf, as the warehouse writes them): Form_gozaresh_dar_paya lists
+-- the documents that name a voucher but are missing here.
+CREATE VIEW [dbo].[chek_sabt_daryaft] AS
+SELECT DISTINCT s.salmali, s.sh_atf AS code_d, s.code_s AS sanad FROM dbo.sanad2 AS s WHERE s.noe_atf = N'دريافت'
+GO
+
+CREATE VIEW [dbo].[chek_sabt_pardakht] AS
+SELECT DISTINCT s.salmali, s.sh_atf AS code_p, s.code_s AS sanad FROM dbo.sanad2 AS s WHERE s.noe_atf = N'پرداخت'
+GO

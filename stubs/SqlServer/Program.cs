@@ -89,7 +89,7 @@ public static class Program
     {
         srv.ScriptsDir = dir;
         var failed = new List<(string name, string file, string batch)>();
-        foreach (var file in Directory.GetFiles(dir, "*.sql").OrderBy(f => f, StringComparer.Ordinal))
+        foreach (var file in ScriptOrder(dir))
         {
             var name = Path.GetFileNameWithoutExtension(file);
             if (srv.CanonicalName(name) != null) continue;
@@ -109,6 +109,28 @@ public static class Program
             if (still.Count == failed.Count) break;
             failed = still;
         }
+    }
+
+    /// <summary>The scripts in name order, except that a script naming another script's database
+    /// (`NAME.dbo.x`, as a view of CalriRoRAD names CalriRoRADSys's tables) comes after that script.</summary>
+    static List<string> ScriptOrder(string dir)
+    {
+        var files = Directory.GetFiles(dir, "*.sql").OrderBy(f => f, StringComparer.Ordinal).ToList();
+        var order = new List<string>();
+        var seen = new HashSet<string>();
+        void Visit(string f)
+        {
+            if (!seen.Add(f)) return;
+            var text = ReadScript(f);
+            foreach (var other in files)
+            {
+                var n = Path.GetFileNameWithoutExtension(other);
+                if (other != f && Regex.IsMatch(text, @"(?<![\w\]])\[?" + Regex.Escape(n) + @"\]?\s*\.\s*\[?dbo\b", RegexOptions.IgnoreCase)) Visit(other);
+            }
+            order.Add(f);
+        }
+        foreach (var f in files) Visit(f);
+        return order;
     }
 
     /// <summary>Creates database NAME (e.g. a company database's attachments database `&lt;company&gt;Image`)
