@@ -247,6 +247,35 @@ CREATE TABLE [dbo].[budje_pishnahadi_daramad] (
 )
 GO
 
+CREATE TABLE [dbo].[budje_pishnahadi_daramadi_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [mab_p_v_g_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_b_m_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_sa_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_noh_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_boje_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari] float NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mab_boje_m] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari_m] float NULL DEFAULT ((0)),
+    [mab_boje_motamem] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem] float NULL DEFAULT ((0)),
+    [mab_boje_motamem_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem_p] float NULL DEFAULT ((0)),
+    [DateSabt] nvarchar(10) NULL,
+    [MR5] float NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -1159,6 +1188,26 @@ CREATE TABLE [dbo].[goroh_hasab] (
 )
 GO
 
+-- The chart of accounts and revenue budget a new fiscal year starts from (Form_salmali copies them by
+-- column position, then noe_vabaste/code_boje/sahm_jari* by name): each holds its table's columns in
+-- its order. They hold no rows here; the product's own chart is not reproduced.
+CREATE TABLE [dbo].[goroh_hasab_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [name_g] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [noe_h] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Ersal] bit NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[groh_vabaste] (
     [salmali] int NULL,
     [code_m] int NULL,
@@ -1306,6 +1355,27 @@ CREATE TABLE [dbo].[kol_hasab] (
 )
 GO
 
+CREATE TABLE [dbo].[kol_hasab_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [mahiat_h] nvarchar(50) NULL,
+    [code_h] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[markaz_hazene] (
     [salmali] int NULL,
     [code_m] int NULL,
@@ -1350,11 +1420,29 @@ CREATE TABLE [dbo].[moein_hasab] (
 GO
 
 CREATE TABLE [dbo].[moein_hasab_a] (
-    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [sharh] nvarchar(500) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
-    [code_da] char(10) NULL
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(100) NULL
 )
 GO
 
@@ -4932,7 +5020,9 @@ GO
 -- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
 -- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
 -- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
--- Khosusiat; KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on).
+-- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_Zarayeb, Table_ER_ZarayebList and
+-- Table_ER_ZaribTadilSayer are left to ClassCreatData: it seeds them with INSERT ... SELECT by position,
+-- which holds only for the columns its CREATE gives them.
 CREATE TABLE [dbo].[H_Table_ParvaneForm] (
     [code_dy] nvarchar(50) NOT NULL,
     [NameForm] nvarchar(200) NOT NULL,
@@ -5001,33 +5091,6 @@ CREATE TABLE [dbo].[Table_ER_ArzeshMamelat] (
 )
 GO
 
-CREATE TABLE [dbo].[Table_ER_Zarayeb] (
-    [IdZ] smallint NOT NULL,
-    [Id] smallint NOT NULL,
-    [NoeGroh] smallint NULL,
-    [Darsad] decimal(18, 2) NULL,
-    [DateAs] nchar(10) NULL,
-    [DateTa] nchar(10) NULL,
-    [Shath] nvarchar(200) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [NoeAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
-    [Flag] bit NULL DEFAULT ((0)),
-    CONSTRAINT [PK_Table_ER_Zarayeb] PRIMARY KEY CLUSTERED ([IdZ], [Id])
-)
-GO
-
-CREATE TABLE [dbo].[Table_ER_ZarayebList] (
-    [Id] smallint NOT NULL,
-    [Noe] smallint NULL,
-    [Name] nvarchar(200) NULL,
-    [Sharh] nvarchar(200) NULL,
-    [Active] bit NOT NULL DEFAULT ((1)),
-    [Flag] bit NULL DEFAULT ((0)),
-    [Khosusiat] int NULL DEFAULT ((0)),
-    CONSTRAINT [PK_Table_ER_ZarayebList] PRIMARY KEY CLUSTERED ([Id])
-)
-GO
-
 CREATE TABLE [dbo].[Table_ER_ZarayebParvaneQ] (
     [IdZ] smallint NOT NULL,
     [Id] smallint NOT NULL,
@@ -5043,20 +5106,6 @@ CREATE TABLE [dbo].[Table_ER_ZarayebParvaneQ] (
     [code_dy] nvarchar(50) NOT NULL DEFAULT (''),
     [KarbariQ] smallint NULL,
     CONSTRAINT [PK_Table_ER_ZarayebParvaneQ] PRIMARY KEY CLUSTERED ([IdZ], [Id])
-)
-GO
-
-CREATE TABLE [dbo].[Table_ER_ZaribTadilSayer] (
-    [IdZ] smallint NOT NULL,
-    [Id] smallint NOT NULL,
-    [NoeGroh] smallint NULL,
-    [Darsad] decimal(18, 2) NULL,
-    [DateAs] nchar(10) NULL,
-    [DateTa] nchar(10) NULL,
-    [Shath] nvarchar(200) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [Flag] bit NULL DEFAULT ((0)),
-    CONSTRAINT [PK_Table_ER_ZaribTadilSayer] PRIMARY KEY CLUSTERED ([IdZ], [Id])
 )
 GO
 
@@ -5269,7 +5318,60 @@ CREATE TABLE [dbo].[tafsili_hasab] (
 )
 GO
 
+CREATE TABLE [dbo].[tafsili_hasab_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [name_t] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[tafsili_hasab2] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [name_t2] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[tafsili_hasab2_a] (
     [salmali] int NULL,
     [code_g] int NULL,
     [code_k] int NULL,
@@ -5493,48 +5595,32 @@ CREATE TABLE [dbo].[arzesh_seting] (
 )
 GO
 
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_e] numeric(18, 0) NULL,
-    [mab_mosavab_e] numeric(18, 0) NULL,
-    [mab_motamem_p_e] numeric(18, 0) NULL,
-    [mab_motamem_e] numeric(18, 0) NULL,
-    [code_t2] int NULL
-)
+-- The current-expense credits of each account (budje_pishnahadi_hazinejariE, administrative): proposed,
+-- approved and amended amounts, with the moein and tafsili accounts' codes and names.
+CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show_edari] AS
+SELECT b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.code_g, b.code_m, b.code_t,
+       (SELECT TOP (1) m.code_h FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS code_hm,
+       (SELECT TOP (1) m.name_m FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_m,
+       (SELECT TOP (1) t.code_h FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS code_ht,
+       (SELECT TOP (1) t.name_t FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS name_t,
+       b.mab_pishnadi AS mab_pishnadi_e, b.mab_mosavab AS mab_mosavab_e, b.mab_motamem_p AS mab_motamem_p_e, b.mab_motamem AS mab_motamem_e, b.code_t2
+FROM (SELECT salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, SUM(mab_pishnadi) AS mab_pishnadi, SUM(mab_mosavab) AS mab_mosavab,
+             SUM(mab_motamem_p) AS mab_motamem_p, SUM(mab_motamem) AS mab_motamem
+      FROM dbo.budje_pishnahadi_hazinejariE GROUP BY salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2) AS b
 GO
 
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_rostaye] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_r] numeric(18, 0) NULL,
-    [mab_mosavab_r] numeric(18, 0) NULL,
-    [mab_motamem_p_r] numeric(18, 0) NULL,
-    [mab_motamem_r] numeric(18, 0) NULL,
-    [code_t2] int NULL
-)
+-- The current-expense credits of each account (budje_pishnahadi_hazinejari, the village): proposed,
+-- approved and amended amounts, with the moein and tafsili accounts' codes and names.
+CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show_rostaye] AS
+SELECT b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.code_g, b.code_m, b.code_t,
+       (SELECT TOP (1) m.code_h FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS code_hm,
+       (SELECT TOP (1) m.name_m FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_m,
+       (SELECT TOP (1) t.code_h FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS code_ht,
+       (SELECT TOP (1) t.name_t FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS name_t,
+       b.mab_pishnadi AS mab_pishnadi_r, b.mab_mosavab AS mab_mosavab_r, b.mab_motamem_p AS mab_motamem_p_r, b.mab_motamem AS mab_motamem_r, b.code_t2
+FROM (SELECT salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, SUM(mab_pishnadi) AS mab_pishnadi, SUM(mab_mosavab) AS mab_mosavab,
+             SUM(mab_motamem_p) AS mab_motamem_p, SUM(mab_motamem) AS mab_motamem
+      FROM dbo.budje_pishnahadi_hazinejari GROUP BY salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2) AS b
 GO
 
 CREATE TABLE [dbo].[chap_sanad] (
@@ -5548,23 +5634,6 @@ CREATE TABLE [dbo].[chap_sanad] (
 )
 GO
 
-CREATE TABLE [dbo].[chek_avaldore_show] (
-    [code_g_daramad_r] nvarchar(50) NULL,
-    [code_k_daramad_r] nvarchar(50) NULL,
-    [code_m_daramad_r] nvarchar(50) NULL,
-    [code_t_daramad_r] nvarchar(50) NULL,
-    [code_t2_daramad_r] nvarchar(50) NULL,
-    [code_h_daramad_r] nvarchar(50) NULL,
-    [name_h_daramad_r] nvarchar(200) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
 
 CREATE TABLE [dbo].[d_erja_name] (
     [code_erja] nvarchar(50) NULL,
@@ -5724,30 +5793,15 @@ CREATE TABLE [dbo].[DatstrasiHesab] (
 )
 GO
 
-CREATE TABLE [dbo].[dg_nagde_vagozari_daryafty_bank_show] (
-    [code_d] int NULL,
-    [r_d] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheques received (daryaft2 lines) that a deposit to the bank (Form_Kh_Nagd) picks from: r_d is
+-- the line, code the deposit it went into (IdNagde, 0 before), noe_nomayesh 3 (shown in both lists).
+CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
+SELECT d.*, d.r AS r_d, d.IdNagde AS code, 3 AS noe_nomayesh FROM dbo.daryaft2 AS d
 GO
 
-CREATE TABLE [dbo].[dg_vosol_bargashti_show] (
-    [id] int NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheques received (daryaft2 lines) that collection or return (Form_Kh_Vosol1) picks from.
+CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
+SELECT d.* FROM dbo.daryaft2 AS d
 GO
 
 CREATE TABLE [dbo].[GimatGathe] (
@@ -5768,19 +5822,10 @@ CREATE TABLE [dbo].[p_jadvale_peyvast] (
 )
 GO
 
-CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
-    [name_amalkar] nvarchar(200) NULL,
-    [noe] smallint NULL,
-    [code_estakhdam] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [code_p] nvarchar(20) NULL
-)
+-- The work and pay items (name, noe) entered in each person's monthly information (p_Ev_Etelaate_Mahane).
+CREATE VIEW [dbo].[p_karkad_in_etalaat_mahane] AS
+SELECT e.name AS name_amalkar, e.noe, e.code_estakhdam, e.code_a, e.code_sh, e.code_b, e.code_da, e.code_dy, e.sal_jari, e.mah_jari, e.code_p
+FROM dbo.p_Ev_Etelaate_Mahane AS e
 GO
 
 -- The employment types each work item (p_av_karkard_khososiat) is defined for.
@@ -5882,26 +5927,10 @@ CREATE TABLE [dbo].[Table_TanZimat_deh] (
 )
 GO
 
-CREATE TABLE [dbo].[test_moror_dastachek] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [code_dasta] nvarchar(50) NULL,
-    [name_dasta] nvarchar(200) NULL,
-    [sh_sh] nvarchar(50) NULL,
-    [sh_pa] nvarchar(50) NULL,
-    [tadad] float NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheque books of each fiscal year (dasta_chek), which the new year takes over (Form_salmali).
+CREATE VIEW [dbo].[test_moror_dastachek] AS
+SELECT d.salmali, d.code_g, d.code_k, d.code_m, d.code_t, d.code_h, d.name_h, d.code_dasta, d.name_dasta, d.sh_sh, d.sh_pa, d.tadad, d.code_t2, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy
+FROM dbo.dasta_chek AS d
 GO
 
 -- Each sub-block (Table_AR_ZirBlok) with the name of its block (Table_AR_Blok, by CodeBoluk).
@@ -6456,6 +6485,13 @@ SELECT b.*,
 FROM dbo.[daryaft2] AS b
 GO
 
+-- The cheques of the opening balance with their income account, as daryaft_show gives them for receipts.
+CREATE VIEW [dbo].[chek_avaldore_show] AS
+SELECT d.code_g_daramad_r, d.code_k_daramad_r, d.code_m_daramad_r, d.code_t_daramad_r, d.code_t2_daramad_r, d.code_h_daramad_r, d.name_h_daramad_r,
+       d.id, d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy
+FROM dbo.daryaft_show AS d
+GO
+
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
 SELECT b.*,
        (SELECT TOP (1) x.[gofl] FROM dbo.[groh_vabaste] AS x WHERE x.[code_m] = b.[code_groh] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [gofl],
@@ -6868,18 +6904,22 @@ SELECT b.*
 FROM dbo.[serch_hasab] AS b
 GO
 
+-- Each account of the chart (serch_hasab) with the detail groups linked to it (ertabat_zirgroh_vabaste:
+-- group code_groh / sub-group code_zirgroh, named in groh_vabaste and zirgroh_vabaste), one line per
+-- link; an account without links stands once with group 0. code_hv/name_hv join the account's code and
+-- name with the link's (code_v), as the account pickers show them.
 CREATE VIEW [dbo].[serch_hasab_vabaste] AS
-SELECT b.*,
-       CAST(NULL AS int) AS [code_groh],
-       CAST(NULL AS nvarchar(50)) AS [code_hv],
-       CAST(NULL AS int) AS [code_m1],
-       CAST(NULL AS int) AS [code_m2],
-       CAST(NULL AS int) AS [code_m3],
-       CAST(NULL AS int) AS [code_zirgroh],
-       CAST(NULL AS nvarchar(200)) AS [name_groh],
-       CAST(NULL AS nvarchar(200)) AS [name_hv],
-       CAST(NULL AS nvarchar(200)) AS [name_zirgroh]
+SELECT b.*, CAST(0 AS int) AS [code_groh], CAST(b.code_h AS nvarchar(50)) AS [code_hv], CAST(0 AS int) AS [code_m1], CAST(0 AS int) AS [code_m2], CAST(0 AS int) AS [code_m3],
+       CAST(0 AS int) AS [code_zirgroh], CAST(N'' AS nvarchar(200)) AS [name_groh], CAST(b.name_h AS nvarchar(200)) AS [name_hv], CAST(N'' AS nvarchar(200)) AS [name_zirgroh]
 FROM dbo.[serch_hasab] AS b
+WHERE NOT EXISTS (SELECT 1 FROM dbo.ertabat_zirgroh_vabaste AS e WHERE e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy)
+UNION ALL
+SELECT b.*, e.code_groh, CAST(RTRIM(b.code_h) + RTRIM(ISNULL(e.code_v, N'')) AS nvarchar(50)), e.code_m1, e.code_m2, e.code_m3, e.code_zirgroh,
+       CAST((SELECT TOP (1) g.name_m FROM dbo.groh_vabaste AS g WHERE g.code_m = e.code_groh AND g.salmali = e.salmali AND g.code_a = e.code_a AND g.code_sh = e.code_sh AND g.code_b = e.code_b AND g.code_da = e.code_da AND g.code_dy = e.code_dy) AS nvarchar(200)),
+       CAST(b.name_h + N' - ' + ISNULL((SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_m = e.code_zirgroh AND z.code_groh = e.code_groh AND z.salmali = e.salmali AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy), N'') AS nvarchar(200)),
+       CAST((SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_m = e.code_zirgroh AND z.code_groh = e.code_groh AND z.salmali = e.salmali AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy) AS nvarchar(200))
+FROM dbo.[serch_hasab] AS b
+     INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[shobe_show] AS
