@@ -247,6 +247,35 @@ CREATE TABLE [dbo].[budje_pishnahadi_daramad] (
 )
 GO
 
+CREATE TABLE [dbo].[budje_pishnahadi_daramadi_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [mab_p_v_g_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_b_m_dore_gabl] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_sa_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_p_v_g_noh_mabna_baravord] numeric(18, 0) NULL DEFAULT ((0)),
+    [mab_boje_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari] float NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [mab_boje_m] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jari_m] float NULL DEFAULT ((0)),
+    [mab_boje_motamem] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem] float NULL DEFAULT ((0)),
+    [mab_boje_motamem_p] numeric(18, 0) NULL DEFAULT ((0)),
+    [sahm_jarie_motamem_p] float NULL DEFAULT ((0)),
+    [DateSabt] nvarchar(10) NULL,
+    [MR5] float NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -1089,7 +1118,18 @@ CREATE TABLE [dbo].[Fish] (
     [IdSanad] int NULL,
     [Date] char(10) NULL,
     [CodeMeli] nvarchar(10) NULL,
-    [vosol] int NULL
+    [vosol] int NULL,
+    [MablageFish] numeric(18, 0) NULL,
+    [ShomareFish] nvarchar(50) NULL,
+    [DateFish] nvarchar(10) NULL,
+    [code_gb] int NULL,
+    [code_kb] int NULL,
+    [code_mb] int NULL,
+    [code_tb] int NULL,
+    [code_t2b] int NULL,
+    [VarizKOnan] nvarchar(200) NULL,
+    [Sharh] nvarchar(500) NULL,
+    [Tel] nvarchar(50) NULL
 )
 GO
 
@@ -1132,6 +1172,26 @@ CREATE TABLE [dbo].[g_karbaran] (
 GO
 
 CREATE TABLE [dbo].[goroh_hasab] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [name_g] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [noe_h] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Ersal] bit NULL DEFAULT ((0))
+)
+GO
+
+-- The chart of accounts and revenue budget a new fiscal year starts from (Form_salmali copies them by
+-- column position, then noe_vabaste/code_boje/sahm_jari* by name): each holds its table's columns in
+-- its order. They hold no rows here; the product's own chart is not reproduced.
+CREATE TABLE [dbo].[goroh_hasab_a] (
     [salmali] int NULL,
     [code_g] int NULL,
     [name_g] nvarchar(200) NULL,
@@ -1295,6 +1355,27 @@ CREATE TABLE [dbo].[kol_hasab] (
 )
 GO
 
+CREATE TABLE [dbo].[kol_hasab_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [name_k] nvarchar(200) NULL,
+    [mahiat_h] nvarchar(50) NULL,
+    [code_h] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [code_a] nvarchar(50) NULL,
+    [code_sh] nvarchar(50) NULL,
+    [code_b] nvarchar(50) NULL,
+    [code_da] nvarchar(50) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[markaz_hazene] (
     [salmali] int NULL,
     [code_m] int NULL,
@@ -1339,11 +1420,29 @@ CREATE TABLE [dbo].[moein_hasab] (
 GO
 
 CREATE TABLE [dbo].[moein_hasab_a] (
-    [code_dy] nvarchar(50) NULL,
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [name_m] nvarchar(50) NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [sharh] nvarchar(500) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
-    [code_da] char(10) NULL
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [Sagf] int NULL DEFAULT ((0)),
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [code_t] int NULL DEFAULT ((0)),
+    [code_t2] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(100) NULL
 )
 GO
 
@@ -1501,7 +1600,12 @@ CREATE TABLE [dbo].[moshakhasatChapFish] (
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
-    [code_da] char(10) NULL
+    [code_da] char(10) NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL
 )
 GO
 
@@ -1834,7 +1938,10 @@ CREATE TABLE [dbo].[p_av_moarefi_Eydi] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -2302,7 +2409,9 @@ CREATE TABLE [dbo].[p_bank] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -2920,7 +3029,10 @@ CREATE TABLE [dbo].[p_Eydi_estekhdam_hesab] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
+    [code_dy] nvarchar(50) NULL,
+    [code_t2] int NULL,
+    [code_v1] nvarchar(50) NULL,
+    [code_v2] nvarchar(50) NULL
 )
 GO
 
@@ -4395,7 +4507,14 @@ CREATE TABLE [dbo].[SoratAglam1] (
     [id] int IDENTITY(1,1) NOT NULL,
     [SumMAb] numeric(18, 0) NULL DEFAULT ((0)),
     [shomare] numeric(18, 0) NULL DEFAULT ((0)),
-    [RSanad] int NULL DEFAULT ((0))
+    [RSanad] int NULL DEFAULT ((0)),
+    [code_gd] int NULL,
+    [code_kd] int NULL,
+    [code_md] int NULL,
+    [code_td] int NULL,
+    [code_t2d] int NULL,
+    [code_goroh_d] int NULL,
+    [code_zirgoroh_d] int NULL
 )
 GO
 
@@ -4832,7 +4951,8 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe] (
     [IdAvarez] numeric(18, 0) NULL,
     [flag] bit NULL,
     [Mohlat] nvarchar(50) NULL,
-    [Message] nvarchar(50) NULL
+    [Message] nvarchar(50) NULL,
+    [IdSalMali] int NULL
 )
 GO
 
@@ -4856,7 +4976,8 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
     [Address] nvarchar(500) NULL,
     [DateDaryaft] nvarchar(10) NULL,
     [FishDaryaft] nvarchar(50) NULL,
-    [SharheDaftareDaryaft] nvarchar(500) NULL
+    [SharheDaftareDaryaft] nvarchar(500) NULL,
+    [IdSalMali] int NULL
 )
 GO
 
@@ -4893,6 +5014,98 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
     [sharh] nvarchar(500) NULL,
     [flag] bit NULL,
     [Gheyrefaal] int NULL
+)
+GO
+
+-- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
+-- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
+-- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
+-- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_Zarayeb, Table_ER_ZarayebList and
+-- Table_ER_ZaribTadilSayer are left to ClassCreatData: it seeds them with INSERT ... SELECT by position,
+-- which holds only for the columns its CREATE gives them.
+CREATE TABLE [dbo].[H_Table_ParvaneForm] (
+    [code_dy] nvarchar(50) NOT NULL,
+    [NameForm] nvarchar(200) NOT NULL,
+    [CodeMeli] nvarchar(10) NOT NULL,
+    [Id] numeric(18, 0) NOT NULL,
+    [Date] nvarchar(10) NULL,
+    [Idkhanevar] int NULL,
+    [IdShakh] int NULL,
+    [IdZamin] int NULL,
+    [NameShakhs] nvarchar(50) NULL,
+    [FamiliShakhs] nvarchar(50) NULL,
+    [sharh] nvarchar(500) NULL,
+    [FileWord] image NULL,
+    [Noe] int NOT NULL DEFAULT ((0)),
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_H_Table_ParvaneForm] PRIMARY KEY CLUSTERED ([code_dy], [NameForm], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_AR_MohasebeFardi] (
+    [code_dy] nvarchar(50) NOT NULL,
+    [Id] numeric(18, 0) NOT NULL,
+    [CodeKhanevar] int NULL,
+    [IdShaksh] int NULL,
+    [NameShaksh] nvarchar(200) NULL,
+    [Avarez] smallint NULL,
+    [Noe] smallint NULL,
+    [NoeSayer] smallint NULL,
+    [ToleHesar] numeric(6, 0) NULL,
+    [DateAvarez] nvarchar(10) NULL,
+    [Sharh] nvarchar(200) NULL,
+    [Mab] numeric(18, 0) NULL,
+    [ZaribAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [DarsadTakhpiph] decimal(6, 2) NOT NULL DEFAULT ((0)),
+    [Takhpiph] numeric(25, 0) NOT NULL DEFAULT ((0)),
+    [Dasti] bit NOT NULL DEFAULT ((0)),
+    [Zavabet] smallint NOT NULL DEFAULT ((0)),
+    [NoePisamagi] smallint NOT NULL DEFAULT ((0)),
+    [ZavabetP] smallint NOT NULL DEFAULT ((0)),
+    [ToleHesarP] decimal(6, 2) NOT NULL DEFAULT ((0)),
+    [MabP] numeric(18, 0) NOT NULL DEFAULT ((0)),
+    [MohatPay] nvarchar(10) NOT NULL DEFAULT (''),
+    [Shart_T] nvarchar(50) NULL,
+    [Flag] bit NULL DEFAULT ((0)),
+    CONSTRAINT [PK_Table_AR_MohasebeFardi] PRIMARY KEY CLUSTERED ([code_dy], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ArzeshMamelat] (
+    [Id] smallint NOT NULL,
+    [GrohRosta] smallint NULL,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL,
+    [Mab] decimal(18, 0) NULL,
+    [DateAs] nvarchar(10) NULL,
+    [DateTa] nvarchar(10) NULL,
+    [TAsArzMabar] int NOT NULL DEFAULT ((0)),
+    [TTaArzMabar] int NOT NULL DEFAULT ((0)),
+    [TZaArzMabar] numeric(18, 2) NOT NULL DEFAULT ((0)),
+    [TAsArzMabar2] int NOT NULL DEFAULT ((0)),
+    [TTaArzMabar2] int NOT NULL DEFAULT ((0)),
+    [TZaArzMabar2] numeric(18, 2) NOT NULL DEFAULT ((0)),
+    [code_dy] nvarchar(50) NOT NULL DEFAULT (''),
+    [Flag] bit NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebParvaneQ] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [Karbari] smallint NULL,
+    [Tabage] nvarchar(100) NULL,
+    [DateAs] nvarchar(10) NULL,
+    [DateTa] nvarchar(10) NULL,
+    [Darsad] numeric(5, 2) NULL,
+    [Zarib] numeric(5, 2) NULL,
+    [ArzeMabarAz] numeric(5, 2) NULL,
+    [ArzeMabarTa] numeric(5, 2) NULL,
+    [Sharh] nvarchar(500) NULL,
+    [code_dy] nvarchar(50) NOT NULL DEFAULT (''),
+    [KarbariQ] smallint NULL,
+    CONSTRAINT [PK_Table_ER_ZarayebParvaneQ] PRIMARY KEY CLUSTERED ([IdZ], [Id])
 )
 GO
 
@@ -5105,7 +5318,60 @@ CREATE TABLE [dbo].[tafsili_hasab] (
 )
 GO
 
+CREATE TABLE [dbo].[tafsili_hasab_a] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [name_t] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
 CREATE TABLE [dbo].[tafsili_hasab2] (
+    [salmali] int NULL,
+    [code_g] int NULL,
+    [code_k] int NULL,
+    [code_m] int NULL,
+    [code_t] int NULL,
+    [code_t2] int NULL,
+    [name_t2] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [g_fahal] nvarchar(50) NULL,
+    [code_h] char(20) NULL,
+    [m_h] int NULL,
+    [maheat_h] nvarchar(50) NULL,
+    [code_a] char(10) NULL,
+    [code_sh] char(10) NULL,
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [noe_vabaste] int NULL DEFAULT ((0)),
+    [code_boje] nvarchar(50) NULL,
+    [DateSabt] nvarchar(10) NULL,
+    [NoeEtebar] nvarchar(50) NULL,
+    [NoeMasraf] nvarchar(50) NULL,
+    [Sagf] int NULL DEFAULT ((0))
+)
+GO
+
+CREATE TABLE [dbo].[tafsili_hasab2_a] (
     [salmali] int NULL,
     [code_g] int NULL,
     [code_k] int NULL,
@@ -5329,48 +5595,32 @@ CREATE TABLE [dbo].[arzesh_seting] (
 )
 GO
 
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_edari] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_e] numeric(18, 0) NULL,
-    [mab_mosavab_e] numeric(18, 0) NULL,
-    [mab_motamem_p_e] numeric(18, 0) NULL,
-    [mab_motamem_e] numeric(18, 0) NULL,
-    [code_t2] int NULL
-)
+-- The current-expense credits of each account (budje_pishnahadi_hazinejariE, administrative): proposed,
+-- approved and amended amounts, with the moein and tafsili accounts' codes and names.
+CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show_edari] AS
+SELECT b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.code_g, b.code_m, b.code_t,
+       (SELECT TOP (1) m.code_h FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS code_hm,
+       (SELECT TOP (1) m.name_m FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_m,
+       (SELECT TOP (1) t.code_h FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS code_ht,
+       (SELECT TOP (1) t.name_t FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS name_t,
+       b.mab_pishnadi AS mab_pishnadi_e, b.mab_mosavab AS mab_mosavab_e, b.mab_motamem_p AS mab_motamem_p_e, b.mab_motamem AS mab_motamem_e, b.code_t2
+FROM (SELECT salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, SUM(mab_pishnadi) AS mab_pishnadi, SUM(mab_mosavab) AS mab_mosavab,
+             SUM(mab_motamem_p) AS mab_motamem_p, SUM(mab_motamem) AS mab_motamem
+      FROM dbo.budje_pishnahadi_hazinejariE GROUP BY salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2) AS b
 GO
 
-CREATE TABLE [dbo].[budje_baravard_eatabarat_jari_show_rostaye] (
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_g] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_ht] nvarchar(50) NULL,
-    [name_t] nvarchar(200) NULL,
-    [mab_pishnadi_r] numeric(18, 0) NULL,
-    [mab_mosavab_r] numeric(18, 0) NULL,
-    [mab_motamem_p_r] numeric(18, 0) NULL,
-    [mab_motamem_r] numeric(18, 0) NULL,
-    [code_t2] int NULL
-)
+-- The current-expense credits of each account (budje_pishnahadi_hazinejari, the village): proposed,
+-- approved and amended amounts, with the moein and tafsili accounts' codes and names.
+CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show_rostaye] AS
+SELECT b.salmali, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.code_g, b.code_m, b.code_t,
+       (SELECT TOP (1) m.code_h FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS code_hm,
+       (SELECT TOP (1) m.name_m FROM dbo.moein_hasab AS m WHERE m.salmali = b.salmali AND m.code_g = b.code_g AND m.code_k = b.code_k AND m.code_m = b.code_m AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_m,
+       (SELECT TOP (1) t.code_h FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS code_ht,
+       (SELECT TOP (1) t.name_t FROM dbo.tafsili_hasab AS t WHERE t.salmali = b.salmali AND t.code_g = b.code_g AND t.code_k = b.code_k AND t.code_m = b.code_m AND t.code_t = b.code_t AND t.code_a = b.code_a AND t.code_sh = b.code_sh AND t.code_b = b.code_b AND t.code_da = b.code_da AND t.code_dy = b.code_dy) AS name_t,
+       b.mab_pishnadi AS mab_pishnadi_r, b.mab_mosavab AS mab_mosavab_r, b.mab_motamem_p AS mab_motamem_p_r, b.mab_motamem AS mab_motamem_r, b.code_t2
+FROM (SELECT salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, SUM(mab_pishnadi) AS mab_pishnadi, SUM(mab_mosavab) AS mab_mosavab,
+             SUM(mab_motamem_p) AS mab_motamem_p, SUM(mab_motamem) AS mab_motamem
+      FROM dbo.budje_pishnahadi_hazinejari GROUP BY salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2) AS b
 GO
 
 CREATE TABLE [dbo].[chap_sanad] (
@@ -5384,23 +5634,6 @@ CREATE TABLE [dbo].[chap_sanad] (
 )
 GO
 
-CREATE TABLE [dbo].[chek_avaldore_show] (
-    [code_g_daramad_r] nvarchar(50) NULL,
-    [code_k_daramad_r] nvarchar(50) NULL,
-    [code_m_daramad_r] nvarchar(50) NULL,
-    [code_t_daramad_r] nvarchar(50) NULL,
-    [code_t2_daramad_r] nvarchar(50) NULL,
-    [code_h_daramad_r] nvarchar(50) NULL,
-    [name_h_daramad_r] nvarchar(200) NULL,
-    [id] int NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
 
 CREATE TABLE [dbo].[d_erja_name] (
     [code_erja] nvarchar(50) NULL,
@@ -5496,25 +5729,16 @@ CREATE TABLE [dbo].[d_vorod_show] (
 )
 GO
 
-CREATE TABLE [dbo].[daftar_asnad_daryaftani_show_max_bank] (
-    [sh_chek] nvarchar(50) NULL,
-    [sh_jari] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [vaziat] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [date_chek] nvarchar(10) NULL,
-    [r] int NULL,
-    [name_h_bank] nvarchar(200) NULL,
-    [name_vabste_hesabentazami] nvarchar(200) NULL,
-    [date_daryaft] nvarchar(10) NULL,
-    [name_bank_shobe] nvarchar(200) NULL,
-    [date_chek_asli] nvarchar(10) NULL
-)
+-- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
+-- (daryaft2), its state (vaziat), bank and dates; date_d, the date its latest stage is filtered on, is
+-- the date it was received.
+CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
+SELECT d.sh_chek, d.sh_jari, d.mablag_chek, d.salmali, d.vaziat, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.date_chek, d.r,
+       d.name_bank AS name_h_bank, CAST(NULL AS nvarchar(200)) AS name_vabste_hesabentazami, d.date_daryaft,
+       d.name_bank AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
+       d.id, d.code_d, d.noe_chek, d.shomare_parvand, d.saheb_chek, d.SharhChek
+FROM dbo.daryaft2 AS d
+WHERE d.mablag_chek > 0
 GO
 
 CREATE TABLE [dbo].[daftar_atabarat] (
@@ -5569,30 +5793,15 @@ CREATE TABLE [dbo].[DatstrasiHesab] (
 )
 GO
 
-CREATE TABLE [dbo].[dg_nagde_vagozari_daryafty_bank_show] (
-    [code_d] int NULL,
-    [r_d] nvarchar(50) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheques received (daryaft2 lines) that a deposit to the bank (Form_Kh_Nagd) picks from: r_d is
+-- the line, code the deposit it went into (IdNagde, 0 before), noe_nomayesh 3 (shown in both lists).
+CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
+SELECT d.*, d.r AS r_d, d.IdNagde AS code, 3 AS noe_nomayesh FROM dbo.daryaft2 AS d
 GO
 
-CREATE TABLE [dbo].[dg_vosol_bargashti_show] (
-    [id] int NULL,
-    [date_chek] nvarchar(10) NULL,
-    [mablag_chek] numeric(15, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheques received (daryaft2 lines) that collection or return (Form_Kh_Vosol1) picks from.
+CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
+SELECT d.* FROM dbo.daryaft2 AS d
 GO
 
 CREATE TABLE [dbo].[GimatGathe] (
@@ -5613,150 +5822,98 @@ CREATE TABLE [dbo].[p_jadvale_peyvast] (
 )
 GO
 
-CREATE TABLE [dbo].[p_karkad_in_etalaat_mahane] (
-    [name_amalkar] nvarchar(200) NULL,
-    [noe] smallint NULL,
-    [code_estakhdam] nvarchar(50) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [code_p] nvarchar(20) NULL
-)
+-- The work and pay items (name, noe) entered in each person's monthly information (p_Ev_Etelaate_Mahane).
+CREATE VIEW [dbo].[p_karkad_in_etalaat_mahane] AS
+SELECT e.name AS name_amalkar, e.noe, e.code_estakhdam, e.code_a, e.code_sh, e.code_b, e.code_da, e.code_dy, e.sal_jari, e.mah_jari, e.code_p
+FROM dbo.p_Ev_Etelaate_Mahane AS e
 GO
 
-CREATE TABLE [dbo].[p_karkard_estekhdam_show] (
-    [code_estekhdam] nvarchar(50) NULL,
-    [noe_estekhdam] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
+-- The employment types each work item (p_av_karkard_khososiat) is defined for.
+CREATE VIEW [dbo].[p_karkard_estekhdam_show] AS
+SELECT DISTINCT b.code_estekhdam,
+       (SELECT TOP (1) e.noe_estekhdam FROM dbo.p_estekhdam AS e WHERE e.code_estekhdam = b.code_estekhdam AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy) AS noe_estekhdam,
+       b.name_karkard, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_av_karkard_khososiat AS b
 GO
 
-CREATE TABLE [dbo].[p_max_sal_soderEydi] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Eydi] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_Eydi per employment type in p_av_Eydi_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodereydi] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Eydi, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_Eydi_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Eydi_khososiat AS x WHERE x.name_Eydi = k.name_Eydi AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_sal_sodermazaya] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_mazaya] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_mazaya per employment type in p_av_mazaya_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodermazaya] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_mazaya, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_mazaya_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_mazaya_khososiat AS x WHERE x.name_mazaya = k.name_mazaya AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_sal_sodersanavat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_Sanavat] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_Sanavat per employment type in p_av_Sanavat_khososiat.
+CREATE VIEW [dbo].[p_max_sal_sodersanavat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Sanavat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_Sanavat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Sanavat_khososiat AS x WHERE x.name_Sanavat = k.name_Sanavat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_karkard] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_karkard per employment type in p_av_karkard_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_karkard] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_karkard, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_karkard_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_karkard_khososiat AS x WHERE x.name_karkard = k.name_karkard AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_kosorat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_kosorat] nvarchar(200) NULL
-)
+-- The latest issue (year, month) of each name_kosorat per employment type in p_av_kosorat_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_kosorat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_kosorat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_kosorat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_kosorat_khososiat AS x WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_taahodat] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_taahodat] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_taahodat per employment type in p_av_taahodat_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_taahodat] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_taahodat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_taahodat_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_taahodat_khososiat AS x WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_max_salsodore_vam] (
-    [sale_sodor] nvarchar(50) NULL,
-    [mahe_sodor] nvarchar(50) NULL,
-    [name_vam] nvarchar(150) NULL
-)
+-- The latest issue (year, month) of each name_vam per employment type in p_av_vam_khososiat.
+CREATE VIEW [dbo].[p_max_salsodore_vam] AS
+SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_vam, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+FROM dbo.p_av_vam_khososiat AS k
+WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_vam_khososiat AS x WHERE x.name_vam = k.name_vam AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
-CREATE TABLE [dbo].[p_morakhasi_khososiat_show] (
-    [sale_ejra] nvarchar(50) NULL,
-    [mahe_ejra] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [moaser_bazkharid] nvarchar(50) NULL,
-    [estegrar] nvarchar(50) NULL,
-    [geyre_faal] bit NULL,
-    [adame_sodore_mojavez] nvarchar(50) NULL,
-    [ejaze_pish_estefade] nvarchar(50) NULL,
-    [morakhasi_bedune_hogug] nvarchar(50) NULL,
-    [code_morakhasie_bedune_hogug] nvarchar(50) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [zakhire] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [mande_sabet] int NULL,
-    [mande_rooz] int NULL,
-    [mande_saat] int NULL,
-    [mande_dagige] int NULL,
-    [entegale_kol] nvarchar(50) NULL,
-    [sharh] nvarchar(500) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL
-)
+-- Each leave rule (p_av_morakhasi_khososiat) with the name of its leave type.
+CREATE VIEW [dbo].[p_morakhasi_khososiat_show] AS
+SELECT b.*,
+       (SELECT TOP (1) m.name_karkard FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_karkard
+FROM dbo.p_av_morakhasi_khososiat AS b
 GO
 
-CREATE TABLE [dbo].[p_morakhasi_mojavez_show] (
-    [shomare] int NULL,
-    [Tarikh] nvarchar(10) NULL,
-    [code_p] nvarchar(20) NULL,
-    [name_p] nvarchar(250) NULL,
-    [name_karkard] nvarchar(200) NULL,
-    [start_date] nvarchar(10) NULL,
-    [end_date] nvarchar(10) NULL,
-    [sub_hh] nvarchar(50) NULL,
-    [sub_mm] nvarchar(50) NULL,
-    [salmali] int NULL,
-    [jam_rooz] numeric(18, 0) NULL,
-    [in_date] nvarchar(10) NULL,
-    [code_morakhasi] nvarchar(50) NULL,
-    [code_khososiat] nvarchar(50) NULL,
-    [start_hh] nvarchar(50) NULL,
-    [start_mm] nvarchar(50) NULL,
-    [end_hh] nvarchar(50) NULL,
-    [end_mm] nvarchar(50) NULL,
-    [sh_hokm] nvarchar(50) NULL,
-    [mabna] nvarchar(50) NULL,
-    [sagfe_m_rooz] nvarchar(50) NULL,
-    [sagfe_m_saat] nvarchar(50) NULL,
-    [sagfe_m_dagige] nvarchar(50) NULL,
-    [zakhire_m_rooz] nvarchar(50) NULL,
-    [zakhire_m_saat] nvarchar(50) NULL,
-    [zakhire_m_dagige] nvarchar(50) NULL,
-    [code_estakhdam] nvarchar(50) NULL
-)
+-- Each leave permit (p_av_morakhasi_mojavez) with the person and employment type of its decree
+-- (sh_hokm), the leave type's name and unit (mabna), its rule's ceilings and reserves, and the hours
+-- and minutes (sub_hh, sub_mm; sub_to_min in all) between its start and end time.
+CREATE VIEW [dbo].[p_morakhasi_mojavez_show] AS
+SELECT b.shomare, b.Tarikh, (SELECT TOP (1) h.code_p FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AS code_p,
+       (SELECT TOP (1) e.name_p + ' ' + e.family_p FROM dbo.p_etlate_persnel AS e WHERE e.code_p = (SELECT TOP (1) h.code_p FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy) AS name_p,
+       (SELECT TOP (1) m.name_karkard FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS name_karkard,
+       b.start_date, b.end_date, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) / 60 AS sub_hh, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) % 60 AS sub_mm, b.salmali, b.jam_rooz, b.in_date, b.code_morakhasi, b.code_khososiat,
+       b.start_hh, b.start_mm, b.end_hh, b.end_mm, b.sh_hokm,
+       (SELECT TOP (1) m.megyas FROM dbo.p_av_moarefi_morakhasi AS m WHERE CAST(m.code_morakhasi AS nvarchar(50)) = b.code_morakhasi AND m.code_a = b.code_a AND m.code_sh = b.code_sh AND m.code_b = b.code_b AND m.code_da = b.code_da AND m.code_dy = b.code_dy) AS mabna,
+       (SELECT TOP (1) k.sagfe_m_rooz FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_rooz, (SELECT TOP (1) k.sagfe_m_saat FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_saat, (SELECT TOP (1) k.sagfe_m_dagige FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS sagfe_m_dagige,
+       (SELECT TOP (1) k.zakhire_m_rooz FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_rooz, (SELECT TOP (1) k.zakhire_m_saat FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_saat, (SELECT TOP (1) k.zakhire_m_dagige FROM dbo.p_av_morakhasi_khososiat AS k WHERE k.code_morakhasi = b.code_morakhasi AND k.code_khososiat = b.code_khososiat AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy) AS zakhire_m_dagige,
+       (SELECT TOP (1) h.code_estakhdam FROM dbo.p_Ev_Ahkam_Moshakhasat AS h WHERE h.sh_hokm = b.sh_hokm AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy) AS code_estakhdam, (CAST(ISNULL(NULLIF(RTRIM(b.end_hh), ''), '0') AS int) * 60 + CAST(ISNULL(NULLIF(RTRIM(b.end_mm), ''), '0') AS int) - CAST(ISNULL(NULLIF(RTRIM(b.start_hh), ''), '0') AS int) * 60 - CAST(ISNULL(NULLIF(RTRIM(b.start_mm), ''), '0') AS int)) AS sub_to_min, b.Sabt, b.flag, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_av_morakhasi_mojavez AS b
 GO
 
-CREATE TABLE [dbo].[p_sale_mali_show] (
-    [name] nvarchar(200) NULL,
-    [shoro] nvarchar(10) NULL,
-    [payan] nvarchar(10) NULL,
-    [code_sale_gabl] nvarchar(50) NULL,
-    [name_sale_gabl] nvarchar(200) NULL,
-    [code] numeric(18, 0) NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- Each fiscal year of the payroll (p_sal_mali) with the name of the year before it.
+CREATE VIEW [dbo].[p_sale_mali_show] AS
+SELECT b.name, b.shoro, b.payan, b.code_sale_gabl,
+       (SELECT TOP (1) x.name FROM dbo.p_sal_mali AS x WHERE CAST(x.code AS nvarchar(50)) = b.code_sale_gabl AND x.code_a = b.code_a AND x.code_sh = b.code_sh AND x.code_b = b.code_b AND x.code_da = b.code_da AND x.code_dy = b.code_dy) AS name_sale_gabl,
+       b.code, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy
+FROM dbo.p_sal_mali AS b
 GO
 
 CREATE TABLE [dbo].[shahr_maliat] (
@@ -5770,46 +5927,28 @@ CREATE TABLE [dbo].[Table_TanZimat_deh] (
 )
 GO
 
-CREATE TABLE [dbo].[test_moror_dastachek] (
-    [salmali] int NULL,
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [code_dasta] nvarchar(50) NULL,
-    [name_dasta] nvarchar(200) NULL,
-    [sh_sh] nvarchar(50) NULL,
-    [sh_pa] nvarchar(50) NULL,
-    [tadad] float NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- The cheque books of each fiscal year (dasta_chek), which the new year takes over (Form_salmali).
+CREATE VIEW [dbo].[test_moror_dastachek] AS
+SELECT d.salmali, d.code_g, d.code_k, d.code_m, d.code_t, d.code_h, d.name_h, d.code_dasta, d.name_dasta, d.sh_sh, d.sh_pa, d.tadad, d.code_t2, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy
+FROM dbo.dasta_chek AS d
 GO
 
-CREATE TABLE [dbo].[View_AR_Blok_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [NameBoluk] nvarchar(200) NULL,
-    [Gheyrefaal] int NULL,
-    [code_dy] nvarchar(50) NULL
-)
+-- Each sub-block (Table_AR_ZirBlok) with the name of its block (Table_AR_Blok, by CodeBoluk).
+CREATE VIEW [dbo].[View_AR_Blok_ZirBlok] AS
+SELECT z.name, z.id, z.CodeBoluk,
+       (SELECT TOP (1) b.name FROM dbo.Table_AR_Blok AS b WHERE CAST(b.id AS nvarchar(50)) = z.CodeBoluk AND b.code_dy = z.code_dy) AS NameBoluk,
+       z.Gheyrefaal, z.code_dy
+FROM dbo.Table_AR_ZirBlok AS z
 GO
 
-CREATE TABLE [dbo].[View_Khanevae_Adavat] (
-    [IdAavat] int NULL,
-    [CodeKhanevar] int NULL,
-    [id] int NULL,
-    [Sarparast] nvarchar(50) NULL,
-    [CodeMelli] nvarchar(50) NULL,
-    [Address] nvarchar(500) NULL
-)
+-- Each tool (Table_ER_Adavat) with its owner: Bravara stores the owner's person id in name and the
+-- household in LastName (as Table_AR_Avaledore does); the person's row gives the rest.
+CREATE VIEW [dbo].[View_Khanevae_Adavat] AS
+SELECT a.id AS IdAavat, f.CodeKhanevar, f.id, f.Sarparast, f.CodeMelli,
+       (SELECT TOP (1) h.Address FROM dbo.Table_ER_Khanevar AS h WHERE h.id = f.CodeKhanevar AND h.code_dy = f.code_dy) AS Address,
+       f.name, f.LastName, a.code_dy
+FROM dbo.Table_ER_Adavat AS a
+     INNER JOIN dbo.Table_ER_Khanevar_Afrad AS f ON CAST(f.id AS nvarchar(200)) = a.name AND CAST(f.CodeKhanevar AS nvarchar(200)) = a.LastName AND f.code_dy = a.code_dy
 GO
 
 -- Views the code reads but never creates or writes, written from their callers where the
@@ -6091,31 +6230,55 @@ WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
           AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
 GO
 
--- Payroll voucher lines of month @sal/@mah for the village @code_da/@code_dy (M_Frm_As_Asnad_Riz
--- groups them by account): each pay result of the month on the account of its benefit (debit),
--- deduction (credit) or employer obligation (debit); @code_estekhdam 0 takes every employment type.
-CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @sal int, @code_estekhdam int, @mah int)
+-- Payroll voucher of employment type @code_estekhdam for month @sal/@mah of the village @code_da/@code_dy,
+-- one line per pay result (M_Frm_As_Asnad_Riz.db_show sums them per account and keeps the net side;
+-- its checks before the call name the accounts used: p_ep_hasab for each person's net pay, p_shobe for
+-- the organisations). The accounts of benefits, deductions, loans and employer obligations are those set
+-- per employment type (*_estekhdam_hesab, as the bonus voucher reads p_mazaya_estekhdam_hesab), found by
+-- the name the calculation stores in name_amalkar. noe2 orders the lines: 1 benefits (debit),
+-- 2 deductions and loans (credit), 3 employer obligations (debit), 4 the same owed to their organisation's
+-- branch (credit), 5 net pay to each person's payable account (credit, row sum_daryafti).
+CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @code_estekhdam int, @sal int, @mah int)
 RETURNS table AS RETURN (
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
        h.magdar AS bad, 0 AS bas, 1 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
-     INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+     INNER JOIN dbo.p_mazaya_estekhdam_hesab AS e ON e.name_mazaya = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
 UNION ALL
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
-       0 AS bad, h.magdar AS bas, 2 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
-     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam)
+     INNER JOIN dbo.p_kosorat_estekhdam_hesab AS e ON e.name_kosorat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
 UNION ALL
-SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
-       h.magdar AS bad, 0 AS bas, 3 AS noe2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, 0, N'0', N'0', 0, 0, 0,
+       0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_vam_estekhdam_hesab AS e ON e.name_vam = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+UNION ALL
+SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       h.magdar, 0, 3, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_taahodat_estekhdam_hesab AS e ON e.name_taahodat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+UNION ALL
+SELECT (SELECT TOP (1) x.[code_g] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_k] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_m] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_t] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_t2] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), (SELECT TOP (1) x.[code_v1] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy),
+       (SELECT TOP (1) x.[code_v2] FROM dbo.[p_sazeman] AS s INNER JOIN dbo.[p_shobe] AS x ON x.code_shobe = s.code_shobe AND x.code_a = s.code_a AND x.code_sh = s.code_sh AND x.code_b = s.code_b AND x.code_da = s.code_da AND x.code_dy = s.code_dy WHERE s.code_sazeman = m.code_sazeman AND s.code_a = m.code_a AND s.code_sh = m.code_sh AND s.code_b = m.code_b AND s.code_da = m.code_da AND s.code_dy = m.code_dy), 0, 0, 0,
+       0, h.magdar, 4, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
      INNER JOIN dbo.p_av_moarefi_taahodat AS m ON m.name_taahodat = h.name_amalkar AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND (@code_estekhdam = 0 OR h.code_estakhdam = @code_estekhdam))
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND h.name_amalkar IN (SELECT e.name_taahodat FROM dbo.p_taahodat_estekhdam_hesab AS e WHERE e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy)
+UNION ALL
+SELECT p.code_ghp, p.code_khp, p.code_mhp, p.code_thp, p.code_t2hp, CAST(p.code_V1hp AS nvarchar(50)), CAST(p.code_V2hp AS nvarchar(50)), 0, 0, 0,
+       0, h.magdar, 5, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_ep_hasab AS p ON p.code_p = h.code_p AND p.code_a = h.code_a AND p.code_sh = h.code_sh AND p.code_b = h.code_b AND p.code_da = h.code_da AND p.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah AND h.noe_amalkar = 'sum_daryafti')
 GO
 
 -- ---------------------------------------------------------------------------------------------
@@ -6320,6 +6483,13 @@ SELECT b.*,
        CAST(NULL AS nvarchar(200)) AS [name_h_zv_h_a],
        CAST(NULL AS nvarchar(200)) AS [name_h_zv_t_a]
 FROM dbo.[daryaft2] AS b
+GO
+
+-- The cheques of the opening balance with their income account, as daryaft_show gives them for receipts.
+CREATE VIEW [dbo].[chek_avaldore_show] AS
+SELECT d.code_g_daramad_r, d.code_k_daramad_r, d.code_m_daramad_r, d.code_t_daramad_r, d.code_t2_daramad_r, d.code_h_daramad_r, d.name_h_daramad_r,
+       d.id, d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy
+FROM dbo.daryaft_show AS d
 GO
 
 CREATE VIEW [dbo].[ertabat_groh_vabaste_show] AS
@@ -6645,17 +6815,18 @@ SELECT b.*
 FROM dbo.[p_sanavat_estekhdam_hesab] AS b
 GO
 
+-- An organisation with its branch (p_shobe, by code_shobe): the branch's name, number and account.
 CREATE VIEW [dbo].[p_sazeman_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [code_g],
-       CAST(NULL AS int) AS [code_k],
-       CAST(NULL AS int) AS [code_m],
-       CAST(NULL AS int) AS [code_t],
-       CAST(NULL AS int) AS [code_t2],
-       CAST(NULL AS nvarchar(50)) AS [code_v1],
-       CAST(NULL AS nvarchar(50)) AS [code_v2],
+       (SELECT TOP (1) x.[code_g] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_g],
+       (SELECT TOP (1) x.[code_k] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_k],
+       (SELECT TOP (1) x.[code_m] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_m],
+       (SELECT TOP (1) x.[code_t] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t],
+       (SELECT TOP (1) x.[code_t2] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t2],
+       (SELECT TOP (1) x.[code_v1] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_v1],
+       (SELECT TOP (1) x.[code_v2] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_v2],
        (SELECT TOP (1) x.[name_shobe] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       (SELECT TOP (1) x.[shomare_shobe] FROM dbo.[p_shobe] AS x WHERE x.[code_shobe] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_sazeman] AS b
 GO
 
@@ -6733,18 +6904,22 @@ SELECT b.*
 FROM dbo.[serch_hasab] AS b
 GO
 
+-- Each account of the chart (serch_hasab) with the detail groups linked to it (ertabat_zirgroh_vabaste:
+-- group code_groh / sub-group code_zirgroh, named in groh_vabaste and zirgroh_vabaste), one line per
+-- link; an account without links stands once with group 0. code_hv/name_hv join the account's code and
+-- name with the link's (code_v), as the account pickers show them.
 CREATE VIEW [dbo].[serch_hasab_vabaste] AS
-SELECT b.*,
-       CAST(NULL AS int) AS [code_groh],
-       CAST(NULL AS nvarchar(50)) AS [code_hv],
-       CAST(NULL AS int) AS [code_m1],
-       CAST(NULL AS int) AS [code_m2],
-       CAST(NULL AS int) AS [code_m3],
-       CAST(NULL AS int) AS [code_zirgroh],
-       CAST(NULL AS nvarchar(200)) AS [name_groh],
-       CAST(NULL AS nvarchar(200)) AS [name_hv],
-       CAST(NULL AS nvarchar(200)) AS [name_zirgroh]
+SELECT b.*, CAST(0 AS int) AS [code_groh], CAST(b.code_h AS nvarchar(50)) AS [code_hv], CAST(0 AS int) AS [code_m1], CAST(0 AS int) AS [code_m2], CAST(0 AS int) AS [code_m3],
+       CAST(0 AS int) AS [code_zirgroh], CAST(N'' AS nvarchar(200)) AS [name_groh], CAST(b.name_h AS nvarchar(200)) AS [name_hv], CAST(N'' AS nvarchar(200)) AS [name_zirgroh]
 FROM dbo.[serch_hasab] AS b
+WHERE NOT EXISTS (SELECT 1 FROM dbo.ertabat_zirgroh_vabaste AS e WHERE e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy)
+UNION ALL
+SELECT b.*, e.code_groh, CAST(RTRIM(b.code_h) + RTRIM(ISNULL(e.code_v, N'')) AS nvarchar(50)), e.code_m1, e.code_m2, e.code_m3, e.code_zirgroh,
+       CAST((SELECT TOP (1) g.name_m FROM dbo.groh_vabaste AS g WHERE g.code_m = e.code_groh AND g.salmali = e.salmali AND g.code_a = e.code_a AND g.code_sh = e.code_sh AND g.code_b = e.code_b AND g.code_da = e.code_da AND g.code_dy = e.code_dy) AS nvarchar(200)),
+       CAST(b.name_h + N' - ' + ISNULL((SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_m = e.code_zirgroh AND z.code_groh = e.code_groh AND z.salmali = e.salmali AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy), N'') AS nvarchar(200)),
+       CAST((SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_m = e.code_zirgroh AND z.code_groh = e.code_groh AND z.salmali = e.salmali AND z.code_a = e.code_a AND z.code_sh = e.code_sh AND z.code_b = e.code_b AND z.code_da = e.code_da AND z.code_dy = e.code_dy) AS nvarchar(200))
+FROM dbo.[serch_hasab] AS b
+     INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[shobe_show] AS
