@@ -20,17 +20,13 @@ Public Class SplashScreen10
         Controls.Add(Label1)
     End Sub
 
-    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
-    ' its Shown never shows again (its next ShowDialog hangs).
-    Private Sub SplashScreen10_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        BeginInvoke(New EventHandler(AddressOf SplashScreen10_Shown), Me, EventArgs.Empty)
-    End Sub
-
-    Private Sub SplashScreen10_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SplashScreen10_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Application.DoEvents()
         Dim job As Integer = noe
         noe = 0
-        Close()
+        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
+        ' hangs on its next ShowDialog.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
         If job = 1 Then Frm_main.BakClose()
     End Sub
 End Class

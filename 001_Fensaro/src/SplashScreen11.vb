@@ -21,13 +21,7 @@ Public Class SplashScreen11
         Controls.Add(Label1)
     End Sub
 
-    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
-    ' its Shown never shows again (its next ShowDialog hangs).
-    Private Sub SplashScreen11_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        BeginInvoke(New EventHandler(AddressOf SplashScreen11_Shown), Me, EventArgs.Empty)
-    End Sub
-
-    Private Sub SplashScreen11_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SplashScreen11_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
         Select Case noe
@@ -39,6 +33,8 @@ Public Class SplashScreen11
         End Select
         Cursor = Cursors.Default
         noe = 0
-        Close()
+        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
+        ' hangs on its next ShowDialog.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 End Class

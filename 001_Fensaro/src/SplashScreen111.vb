@@ -25,13 +25,7 @@ Public Class SplashScreen111
         Controls.Add(Label1)
     End Sub
 
-    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
-    ' its Shown never shows again (its next ShowDialog hangs).
-    Private Sub SplashScreen111_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        BeginInvoke(New EventHandler(AddressOf SplashScreen111_Shown), Me, EventArgs.Empty)
-    End Sub
-
-    Private Sub SplashScreen111_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SplashScreen111_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         If noe = 0 Then Exit Sub
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
@@ -47,6 +41,8 @@ Public Class SplashScreen111
         End Try
         Cursor = Cursors.Default
         noe = 0
-        Close()
+        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
+        ' hangs on its next ShowDialog.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 End Class

@@ -27,13 +27,7 @@ Public Class SplashScreen1
         Controls.Add(Label1)
     End Sub
 
-    ' The job starts from Load, once the window is up: under Mono a window that closes itself from
-    ' its Shown never shows again (its next ShowDialog hangs).
-    Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        BeginInvoke(New EventHandler(AddressOf SplashScreen1_Shown), Me, EventArgs.Empty)
-    End Sub
-
-    Private Sub SplashScreen1_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SplashScreen1_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
         Try
@@ -66,6 +60,8 @@ Public Class SplashScreen1
         End Try
         Cursor = Cursors.Default
         noe = 0
-        Close()
+        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
+        ' hangs on its next ShowDialog.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 End Class
