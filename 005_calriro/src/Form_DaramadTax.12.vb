@@ -6,7 +6,8 @@ Imports CrystalDecisions.Shared
 Partial Public Class Form_DaramadTax
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextboxX_chekad6 As calriro.chekadTexbox.TextboxX_chekad
+    ' The count box (تعداد) the designer makes as TextboxX_fensaro6, under its other name (New joins them).
+    Friend WithEvents TextboxX_chekad6 As Global.calriro.fensaroTexbox.TextboxX_fensaro
 
     Private Sub گـواهيانجامكـارToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گـواهيانجامكـارToolStripMenuItem.Click
         Dim dt As New DataTable

@@ -4,6 +4,17 @@ Partial Public Class Form_DaramadTax
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The designer makes the totals' boxes as TextboxX_fensaro1..6; the save and the print read the
+    ''' payable total and the count as TextboxX_chekad4 and TextboxX_chekad6. Each pair is one
+    ''' control: the constructor points the second name at it.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        TextboxX_chekad4 = TextboxX_fensaro4
+        TextboxX_chekad6 = TextboxX_fensaro6
+    End Sub
+
+    ''' <summary>
     ''' The button beside the voucher number (t4) opens that accounting voucher, as
     ''' Form_soratvazyat's ButtonX1 does.
     ''' </summary>

@@ -33,7 +33,8 @@ Partial Public Class Form_DaramadTax
     Friend WithEvents TextBox1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents TextboxX_chekad4 As chekadTexbox.TextboxX_chekad
+    ' The payable total (قابل پرداخت) the designer makes as TextboxX_fensaro4, under its other name (New joins them).
+    Friend WithEvents TextboxX_chekad4 As Global.calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextBoxX3 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents CheckBoxX1 As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
