@@ -7,7 +7,7 @@ Partial Public Class Frm_ExportToexcelBodje1
     ''' Each listed index sets both fields, so no earlier scale lingers. Index -1 or above 4 leaves
     ''' them unchanged, and before any selection both hold 0.
     ''' </summary>
-    Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
         ' At most one of the pair differs from 1.
         If ComboBox9.SelectedIndex = 0 Then
             tagsim = 1
