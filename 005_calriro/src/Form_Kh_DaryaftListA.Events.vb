@@ -5,6 +5,15 @@ Partial Public Class Form_Kh_DaryaftListA
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The designer makes the name filter as TextboxX_fensaro1, the box Form_Kh_DaryaftList filters
+    ''' by; this form's code reads it as TextboxX_chekad1. One control: New points the second name at it.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        TextboxX_chekad1 = TextboxX_fensaro1
+    End Sub
+
+    ''' <summary>
     ''' Load (بارگذاری): lists the people of the chosen income account.
     ''' </summary>
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click

@@ -7,7 +7,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
     ''' <summary>
     ''' Lists the people (linked sub-accounts, zirgroh_vabaste) tied to the income account, those
-    ''' whose name holds the text of TextboxX_chekad1 (all when the designer has not made that box), in
+    ''' whose name holds the text of TextboxX_chekad1 (all when it is empty), in
     ''' the columns the print routines read:
     ''' 1 name, 6-10 account, 11 group, 12 sub-group, 13 the tick that picks rows to print.
     ''' </summary>
@@ -27,7 +27,7 @@ Partial Public Class Form_Kh_DaryaftListA
         cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
         cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
         cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        cmd.Parameters.AddWithValue("@name", If(TextboxX_chekad1 Is Nothing, "", Trim(TextboxX_chekad1.Text)))
+        cmd.Parameters.AddWithValue("@name", Trim(TextboxX_chekad1.Text))
         Dim dt As New DataTable
         Call New SqlDataAdapter(cmd).Fill(dt)
         For i As Integer = 0 To dt.Rows.Count - 1

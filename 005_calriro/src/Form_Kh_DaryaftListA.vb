@@ -51,7 +51,8 @@ Partial Public Class Form_Kh_DaryaftListA
     Friend WithEvents چاپقراردادبدونجریمهToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
     Friend WithEvents TextboxX_fensaro2 As fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents TextboxX_chekad1 As chekadTexbox.TextboxX_chekad
+    ' The name filter the designer makes as TextboxX_fensaro1 (as on Form_Kh_DaryaftList), under its other name (New joins them).
+    Friend WithEvents TextboxX_chekad1 As Global.calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents LabelX29 As DevComponents.DotNetBar.LabelX
     Friend WithEvents چاپقراردادباجریمهفرمت2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents چاپقراردادبدونجریمهفرمت2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
