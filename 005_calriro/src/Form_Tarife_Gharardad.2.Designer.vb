@@ -17,9 +17,11 @@ Partial Class Form_Tarife_Gharardad
     Friend WithEvents TextboxX_fensaro2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextboxX_fensaro1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextBox5 As calriro.fensaroTexbox.TextboxX_fensaro
+    ' The agreement number box the designer makes as TextboxX1, under its other name (New joins them).
     Friend WithEvents TextBox2 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextBox4 As calriro.fensaroTexbox.TextboxX_fensaro
-    Friend WithEvents TextBox3 As calriro.fensaroTexbox.TextboxX_fensaro
+    ' The contractor box the designer makes as TIdPamankar, under its other name (New joins them).
+    Friend WithEvents TextBox3 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents TextBox1 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextboxX_fensaro5 As calriro.fensaroTexbox.TextboxX_fensaro
     Friend WithEvents TextboxX_fensaro4 As calriro.fensaroTexbox.TextboxX_fensaro

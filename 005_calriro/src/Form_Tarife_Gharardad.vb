@@ -11,6 +11,9 @@ Partial Public Class Form_Tarife_Gharardad
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
+        ' sabt sends the focus to the missing agreement number and contractor under these names.
+        TextBox2 = TextboxX1
+        TextBox3 = TIdPamankar
     End Sub
 
     'Form overrides dispose to clean up the component list.
