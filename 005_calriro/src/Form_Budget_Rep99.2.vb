@@ -9,7 +9,7 @@ Partial Public Class Form_Budget_Rep99
         print_asli()
         Exit Sub
     End Sub
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         noe_print = "n"
         print()
     End Sub

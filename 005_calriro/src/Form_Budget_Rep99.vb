@@ -26,7 +26,7 @@ Partial Public Class Form_Budget_Rep99
     ''' changes the stored definition for every session on the database, not just this form, and
     ''' fails if the view does not already exist.
     ''' </summary>
-    Private Sub Form_Budget_Rep_Shown(sender As Object, e As EventArgs)
+    Private Sub Form_Budget_Rep_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         c2.SelectedIndex = 0
         c1.SelectedIndex = 0
         ' c1 is focused last so keyboard entry starts at the budget type.
@@ -76,7 +76,7 @@ Partial Public Class Form_Budget_Rep99
 
 #End Region
 #Region "حساب جيک"
-    Private Sub c2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub c2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c2.SelectedIndexChanged
         ' Index 5 is the only scope that uses a single account, so only it enables t1.
         If c2.SelectedIndex <> 5 Then
 
@@ -94,7 +94,7 @@ Partial Public Class Form_Budget_Rep99
             t1.Enabled = True
         End If
     End Sub
-    Private Sub c1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub c1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c1.KeyDown
         ' Left advances and Right goes back, so arrow navigation follows right-to-left order.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Left Then
             ' With no budget type chosen, the key is left unhandled and focus stays on c1.
@@ -107,7 +107,7 @@ Partial Public Class Form_Budget_Rep99
             End If
         End If
     End Sub
-    Private Sub c2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub c2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c2.KeyDown
         If e.KeyCode = Keys.Right Then
             e.Handled = True
             c1.Focus()
@@ -129,7 +129,7 @@ Partial Public Class Form_Budget_Rep99
         End If
     End Sub
 
-    Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
         ' Up returns to c2, and Enter or Down moves on to the toolbar.
         If e.KeyCode = Keys.Up Then
             e.Handled = True
