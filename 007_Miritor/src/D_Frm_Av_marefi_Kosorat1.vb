@@ -30,6 +30,9 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The validity month (GroupBox2, تاریخ اعتبار) is made as Combobox_chekad1; the save's checks
+        ' read it as Combobox_fensaro1. One control under both names.
+        Combobox_fensaro1 = Combobox_chekad1
     End Sub
 
 End Class
