@@ -92,6 +92,9 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The name filter is made as TextboxX_chekadAll1 (its TextChanged reruns onvan_select);
+        ' onvan_select and the reset read it as TextboxX_fensaroAll1. One control under both names.
+        TextboxX_fensaroAll1 = TextboxX_chekadAll1
     End Sub
 
 End Class
