@@ -92,6 +92,11 @@ Partial Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The year and month boxes of GroupPanel6 are made as TextboxX_chekadAll1 and Combobox_chekad1;
+        ' the form's code and key handlers use them as TextboxX_fensaroAll1 and Combobox_fensaro1.
+        ' One control under both names; only the second names have handlers, so each key runs once.
+        TextboxX_fensaroAll1 = TextboxX_chekadAll1
+        Combobox_fensaro1 = Combobox_chekad1
     End Sub
 
     'Form overrides dispose to clean up the component list.
