@@ -8,6 +8,9 @@ Partial Public Class Form_tarif_hasab
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The ceiling box (Sagf, سقف) is made as TextboxX_chekad1; the saves read it as
+        ' TextboxX_fensaro1, calriro's designer name for it. One control under both names.
+        TextboxX_fensaro1 = TextboxX_chekad1
     End Sub
 
     'Form overrides dispose to clean up the component list.
