@@ -163,6 +163,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Load ends on the employment-code box (F1 picker), made as TextboxX_chekadAll2 and named
+        ' TextboxX_fensaroAll2 there. One control under both names.
+        TextboxX_fensaroAll2 = TextboxX_chekadAll2
     End Sub
 
     'System.Windows.Forms.Form overrides dispose to clean up the component list.
