@@ -455,18 +455,20 @@ Partial Public Class Form_DaramadTax
                 DataGridView1.CurrentRow.Selected = False
             Catch ex As Exception
             End Try
-            Dim kol, takhfif, khales, arzesh, pardakht As Decimal
+            ' The totals go to the boxes beside their labels, as on Form_sorataglam2: amount
+            ' (fensaro5), discount (2), net (1), value added (3), payable (4, saved as SumMAb) and count (6).
+            Dim kol, takhfif, khales, arzesh, pardakht, tadad As Decimal
             For Each r As DataRow In lines.Rows
                 kol += CDec(Val(r("mab_kol").ToString)) : takhfif += CDec(Val(r("takhfif").ToString))
                 khales += CDec(Val(r("mab_khales").ToString)) : arzesh += CDec(Val(r("mab_arzesh").ToString))
-                pardakht += CDec(Val(r("mab_pardakht").ToString))
+                pardakht += CDec(Val(r("mab_pardakht").ToString)) : tadad += CDec(Val(r("tadad").ToString))
             Next
-            TextboxX_fensaro1.Text = Math.Round(kol).ToString
+            TextboxX_fensaro5.Text = Math.Round(kol).ToString
             TextboxX_fensaro2.Text = Math.Round(takhfif).ToString
-            TextboxX_fensaro5.Text = Math.Round(khales).ToString
+            TextboxX_fensaro1.Text = Math.Round(khales).ToString
             TextboxX_fensaro3.Text = Math.Round(arzesh).ToString
             TextboxX_fensaro4.Text = Math.Round(pardakht).ToString
-            TextboxX_chekad4.Text = Math.Round(pardakht).ToString
+            TextboxX_fensaro6.Text = Math.Round(tadad).ToString
             Dim head As DataTable = SheetTable("select IdSanad, RSanad from DaramadTax1 where " & SheetWhere)
             t4.Text = If(head.Rows.Count > 0, head.Rows(0)("IdSanad").ToString.Trim, "")
             If Val(t4.Text) = 0 Then t4.Text = ""
