@@ -6,6 +6,7 @@
 ' the line menu reads it from cell 0; goods code and quantity; the goods' ledger and sub-account
 ' codes hidden), the quantity sum (TextBox5) and the tool bar. TextBox10 (registered) and TextBox22
 ' (the number this window holds) are state.
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form_Gabz_Anbar_magdari1
     Private components As System.ComponentModel.IContainer
 

@@ -6,6 +6,7 @@
 ' quantity and unit price typed; the goods' ledger and sub-account codes hidden), the stock of the
 ' current line's goods (TextBox3), the sums (quantity TextBox5, amount TextBox4) and the tool bar.
 ' TextBox10 (registered) and TextBox22 (the number this window holds) are state.
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form_Gabz_Anbar_riyali_amval1
     Private components As System.ComponentModel.IContainer
 

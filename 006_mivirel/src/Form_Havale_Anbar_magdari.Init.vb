@@ -8,6 +8,7 @@
 ' TextBox9 (registered), TextBox22 (the number this window holds) are state; TextBox13 is the hint
 ' ButtonX3 shows while the mouse is over it. Timer1 keeps the sum and the number's lock current
 ' while the window is shown.
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form_Havale_Anbar_magdari
     Private components As System.ComponentModel.IContainer
 

@@ -8,6 +8,7 @@
 ' the tool bar with the keys me_KeyUp answers. TextBox22 (the number this window holds) is state;
 ' TextBox13 and TextBox14 are the hints the two buttons show while the mouse is over them.
 ' Timer1 keeps the sums and the number's lock current while the window is shown.
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form_havala_masraf_dakhalia
     Private components As System.ComponentModel.IContainer
 

@@ -9,6 +9,7 @@
 ' vouchers of a number (TextBox22 to TextBox21) or date range (TextBox23 to TextBox20) in the form
 ' ComboBox7 names (its items by the position preint_k compares; the fourth is the monthly voucher,
 ' whose month is ComboBox6).
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form_search_sanad_kol_a
     Private components As System.ComponentModel.IContainer
 
