@@ -5,7 +5,7 @@
 ''' new1 and hasab, as the year closing runs them). Noe 2, asked for after Form_sabt_sanada writes
 ''' an opening voucher, names no routine the code holds (Form_sanad_aftatahe_a is only a stand-in
 ''' here), so the window just shows and closes. The job starts from Load, which comes with every
-''' ShowDialog (Mono raises Shown only the first time a window shows).
+''' ShowDialog (under Mono a window that closes itself inside its Shown hangs on its next ShowDialog).
 ''' </summary>
 Public Class SplashScreen1
     Inherits System.Windows.Forms.Form

@@ -4,8 +4,8 @@
 ''' 3 calculate the monthly input, 4 load the monthly input, 5 load the payroll voucher (the
 ''' mission voucher when that kind is chosen), 6 post the voucher for every village council,
 ''' 7/34 decrees to Excel (formats 1 and 2), 8 select every payment row, 33 import the monthly
-''' input from Excel. The job starts from Load, which comes with every ShowDialog: callers that
-''' keep this window and show it again (Mono raises Shown only once) still get their job run.
+''' input from Excel. The job starts from Load, which comes with every ShowDialog, once the window
+''' is up: under Mono a window that closes itself inside its Shown hangs on its next ShowDialog.
 ''' </summary>
 Public Class SplashScreen1
     Inherits System.Windows.Forms.Form
