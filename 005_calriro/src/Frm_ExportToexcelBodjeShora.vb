@@ -1,15 +1,12 @@
 ''' <summary>
-''' Frm_ExportToexcelBodjeShora: a form other forms open; it holds the controls and values they set and read.
+''' Frm_ExportToexcelBodjeShora: the main window's "ارسال به ایکسل" for the council variant
+''' (set_narmafzar.NoeMali = 5). Nothing gives it more than Frm_ExportToexcelBodje1 does, so it is
+''' that form and its exports under its own name.
 ''' </summary>
 Public Class Frm_ExportToexcelBodjeShora
-    Inherits System.Windows.Forms.Form
-
+    Inherits Frm_ExportToexcelBodje1
 
     Public Sub New()
         Name = "Frm_ExportToexcelBodjeShora"
-        Text = "Frm_ExportToexcelBodjeShora"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
     End Sub
 End Class
