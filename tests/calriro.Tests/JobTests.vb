@@ -326,4 +326,48 @@ Public Class JobTests
             filter.Hide()
         End Try
     End Sub
+
+    ' --- budget ---
+
+    ' "بودجه مصوب عمران" writes, for each registered village, its development items with the
+    ' proposed and approved amounts into a workbook in the chosen folder.
+    <Fact>
+    Public Sub ApprovedDevelopmentBudgetGoesToAWorkbookPerVillage()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "calriro-export-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Exec("delete from dehyari where code_dy='T9'; delete from sal_mali where code_dy='T9'; delete from tafsili_hasab where code_dy='T9'; delete from budje_pishnahadi_hazineomrani_manabetamin where code_dy='T9'")
+        Exec("insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt) values ('0','0','0','0','T9',N'دهیاری آزمون',1)")
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (9004,N'1403',@s,@p,'0','0','0','0','T9')", args:={"@s", Sal & "/01/01", "@p", Sal & "/12/29"})
+        Exec("insert into tafsili_hasab (salmali,code_g,code_k,code_m,code_t,name_t,code_h,code_a,code_sh,code_b,code_da,code_dy) values (9004,8,3,1,1,N'آسفالت معابر','80301001','0','0','0','0','T9')")
+        Exec("insert into budje_pishnahadi_hazineomrani_manabetamin (salmali,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy,ms_manbae_tamin,ms_etabar_pishnahadi,pi_etabar_pishnahadi) values (9004,8,3,1,1,'0','0','0','0','T9',N'دولتی',2000000,1500000)")
+        modPublic.CodeGHazine = 8
+        modPublic.NoeShahr = "روستایی"
+        Dim f As New Frm_ExportToexcelBodje1
+        Dim picker = CType(f.GetType().GetProperty("FolderBrowserDialog1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), FolderBrowserDialog)
+        Dim seen As New List(Of String)
+        ' The person picks the folder in the dialog and closes the message that follows.
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub(s, e)
+                                   For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       seen.Add(d.GetType().Name)
+                                       picker.SelectedPath = dir
+                                       d.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+        Try
+            Showing(f)
+            timer.Start()
+            Ctl(Of Button)(f, "Button1").PerformClick()
+            timer.Stop()
+            Dim file As String = Path.Combine(dir, "آزمون - بودجه مصوب عمران روستایی سال " & Sal & ".xlsx")
+            Assert.True(IO.File.Exists(file), String.Join(" / ", seen) & ": " & String.Join(", ", Directory.GetFiles(dir)))
+            Dim sheet As Object = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(file).Sheets(1)
+            Assert.Equal({"80301001", "آسفالت معابر", "0", "0", "1500000", "2000000"}, Enumerable.Range(1, 6).Select(Function(c) CStr(sheet.Cells(3, c).Text).Trim()).ToArray())
+        Finally
+            timer.Stop()
+            f.Close()
+            Exec("delete from dehyari where code_dy='T9'; delete from sal_mali where code_dy='T9'; delete from tafsili_hasab where code_dy='T9'; delete from budje_pishnahadi_hazineomrani_manabetamin where code_dy='T9'")
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
 End Class
