@@ -30,7 +30,6 @@ Partial Public Class Frm_ExportToexcelBodje1
         ComboBox9.Name = "ComboBox9"
         ComboBox9.Size = New Size(160, 21)
         ComboBox9.TabIndex = 0
-        R5.AutoSize = True
         R5.Name = "R5"
         R5.TabIndex = 1
         R5.Text = "خدمات اداري"
@@ -42,7 +41,7 @@ Partial Public Class Frm_ExportToexcelBodje1
         Button6 = AddButton(6, "اصلاحيه درآمد (همه دهیاری ها)")
         Button7 = AddButton(7, "عملکرد بودجه")
         ' The services workbook is R5's administrative services or, unchecked, the other services.
-        Dim services As New RadioButton With {.Text = "خدمات", .AutoSize = True, .Checked = True}
+        Dim services As New RadioButton With {.Text = "خدمات", .Checked = True}
         AddChoices(Button3, R5, services)
         R9.Text = "خدمات اداري"
         R10.Text = "خدمات"
@@ -69,7 +68,10 @@ Partial Public Class Frm_ExportToexcelBodje1
     ''' <summary>Radio buttons on a panel of their own beside a button, so each set is chosen apart.</summary>
     Private Sub AddChoices(ByVal beside As Button, ByVal ParamArray choices() As RadioButton)
         Dim p As New FlowLayoutPanel With {.Location = New Point(250, beside.Top), .Size = New Size(300, 28)}
-        p.Controls.AddRange(choices)
+        For Each c As RadioButton In choices
+            c.AutoSize = True
+            p.Controls.Add(c)
+        Next
         Controls.Add(p)
     End Sub
 
