@@ -157,19 +157,19 @@ CREATE TABLE [dbo].[chek_bargashty] (
     [name_bang] nvarchar(200) NULL,
     [code_pay] nvarchar(50) NULL,
     [name_pay] nvarchar(200) NULL,
+    [code_daryaft] nvarchar(50) NULL,
+    [name_daryaft] nvarchar(200) NULL,
     [code_bank] nvarchar(50) NULL,
     [name_bank] nvarchar(200) NULL,
     [daryaft] nvarchar(50) NULL,
     [sanad_daryaft] nvarchar(50) NULL,
+    [pardakht] nvarchar(50) NULL,
+    [sanad_pardakht] nvarchar(50) NULL,
     [sanad_darjaryan] nvarchar(50) NULL,
     [sanad_bargasht] nvarchar(50) NULL,
     [code_chek] int NULL,
     [code_k_b] nvarchar(50) NULL,
-    [code_m_b] nvarchar(50) NULL,
-    [code_daryaft] nvarchar(50) NULL,
-    [name_daryaft] nvarchar(200) NULL,
-    [pardakht] nvarchar(50) NULL,
-    [sanad_pardakht] nvarchar(50) NULL
+    [code_m_b] nvarchar(50) NULL
 )
 GO
 
@@ -208,10 +208,10 @@ CREATE TABLE [dbo].[chek_nazde_bank] (
     [name_bank] nvarchar(200) NULL,
     [daryaft] nvarchar(50) NULL,
     [sanad_daryaft] nvarchar(50) NULL,
+    [sanad_darjaryan] nvarchar(50) NULL,
     [code_chek] int NULL,
     [code_k_b] nvarchar(50) NULL,
-    [code_m_b] nvarchar(50) NULL,
-    [sanad_darjaryan] nvarchar(50) NULL
+    [code_m_b] nvarchar(50) NULL
 )
 GO
 
@@ -1260,6 +1260,16 @@ CREATE TABLE [dbo].[sal_mali] (
 )
 GO
 
+-- Each fiscal year has one falag_form row (the screens' locks and the opening-cheque flags):
+-- the cheque screens read Rows(0) of it and UPDATE it, the year's deletion (Form_main.del_salmali)
+-- deletes it, and nothing in the code inserts it; a year gets it, with every flag 0, when its
+-- sal_mali row is inserted.
+CREATE TRIGGER [dbo].[sal_mali_falag_form] ON [dbo].[sal_mali] AFTER INSERT AS
+INSERT INTO dbo.falag_form (salmali, sabt_chek_aval_m_n_s, sabt_chek_aval_m_n_b, sabt_chek_aval_m_v, chek_aval_shercat, chek_aval_moshtary, chek_shercat, chek_moshtary, sabt_chek_aval_sh)
+SELECT DISTINCT i.code, 0, 0, 0, 0, 0, 0, 0, 0 FROM inserted AS i
+WHERE i.code IS NOT NULL AND NOT EXISTS (SELECT 1 FROM dbo.falag_form AS f WHERE f.salmali = i.code)
+GO
+
 CREATE TABLE [dbo].[sanad1] (
     [salmali] int NULL,
     [code_s] int NULL,
@@ -1603,13 +1613,22 @@ CREATE VIEW [dbo].[sanad_1] AS
 SELECT salmali, code_s, SUM(mab_bad) AS mablag_bad FROM dbo.sanad2 GROUP BY salmali, code_s
 GO
 
--- Received cheques (chek_kol_m) and issued cheques with their state (chek_kol_sh).
+-- Every received cheque with its state (chek_kol_m: 1 at the cash box, 2 at a bank, 3 handed
+-- over, 4 cashed, 5 returned) and every issued cheque with its state (chek_kol_sh: 1 not cashed,
+-- 2 cashed, 3 returned), over the registers that hold them. Form_chek_moshtary_a.datag6_show and
+-- Form_chek_sherkat_a read them by position: the columns stand in the order those readers take.
 CREATE VIEW [dbo].[chek_kol_m] AS
-SELECT salmali, sh_chek, date_ch AS date_chek, mablag FROM dbo.moror_dasta_chek
+SELECT mablag, code_chek, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, CAST(code_pay AS nvarchar(50)) AS code_pay, name_pay, code_daryaft, name_daryaft, CAST(NULL AS nvarchar(50)) AS code_sandog, daryaft AS dryaft, sanad_daryaft, CAST(NULL AS nvarchar(50)) AS pay, CAST(NULL AS nvarchar(50)) AS sanad_pardakht, CAST(NULL AS nvarchar(50)) AS sanad_nagde, CAST(NULL AS nvarchar(50)) AS sanad_darjaryan, CAST(NULL AS nvarchar(50)) AS sanad_vosol, CAST(NULL AS nvarchar(50)) AS sanad_bargasht, CAST(NULL AS nvarchar(50)) AS code_bank, CAST(NULL AS nvarchar(200)) AS name_bank, CAST(NULL AS nvarchar(200)) AS name_sandog, 1 AS vazeyat, salmali FROM dbo.chek_nazde_sandog
+UNION ALL SELECT mablag, code_chek, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, CAST(code_pay AS nvarchar(50)) AS code_pay, name_pay, NULL AS code_daryaft, NULL AS name_daryaft, NULL AS code_sandog, daryaft AS dryaft, sanad_daryaft, NULL AS pay, NULL AS sanad_pardakht, NULL AS sanad_nagde, sanad_darjaryan, NULL AS sanad_vosol, NULL AS sanad_bargasht, code_bank, name_bank, NULL AS name_sandog, 2 AS vazeyat, salmali FROM dbo.chek_nazde_bank
+UNION ALL SELECT mablag, code_chek, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, CAST(code_pay AS nvarchar(50)) AS code_pay, name_pay, code_daryaft, name_daryaft, NULL AS code_sandog, daryaft AS dryaft, sanad_daryaft, pay, sanad_pay AS sanad_pardakht, NULL AS sanad_nagde, NULL AS sanad_darjaryan, NULL AS sanad_vosol, NULL AS sanad_bargasht, NULL AS code_bank, NULL AS name_bank, NULL AS name_sandog, 3 AS vazeyat, salmali FROM dbo.chek_vagozarshode_moshtary
+UNION ALL SELECT mablag, code_chek, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, CAST(code_pay AS nvarchar(50)) AS code_pay, name_pay, NULL AS code_daryaft, NULL AS name_daryaft, code_sandog, dryaft, sanad_daryaft, NULL AS pay, NULL AS sanad_pardakht, sanad_nagde, sanad_darjaryan, sanad_vosol, NULL AS sanad_bargasht, code_bank, name_bank, name_sandog, 4 AS vazeyat, salmali FROM dbo.chek_vosoly_moshtary
+UNION ALL SELECT mablag, code_chek, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, CAST(code_pay AS nvarchar(50)) AS code_pay, name_pay, code_daryaft, name_daryaft, NULL AS code_sandog, daryaft AS dryaft, sanad_daryaft, pardakht AS pay, sanad_pardakht, NULL AS sanad_nagde, sanad_darjaryan, NULL AS sanad_vosol, sanad_bargasht, code_bank, name_bank, NULL AS name_sandog, 5 AS vazeyat, salmali FROM dbo.chek_bargashty
 GO
 
 CREATE VIEW [dbo].[chek_kol_sh] AS
-SELECT salmali, sh_chek, date_ch AS date_chek, mablag, vazeat AS vazeyat FROM dbo.moror_dasta_chek
+SELECT mablag, sh_chek, date_chek, date_pay, code_bank, name_bank, code_daryaft, name_daryaft, pay, sanad_pay, CAST(NULL AS nvarchar(50)) AS sanad_vosol, CAST(NULL AS nvarchar(50)) AS sanad_bargasht, 1 AS vazeyat, code_chek, salmali FROM dbo.chek_vosolnashode_shercat
+UNION ALL SELECT mablag, sh_chek, date_chek, date_pay, code_bank, name_bank, code_daryaft, name_daryaft, pay, sanad_pay, sanad_vosol, NULL AS sanad_bargasht, 2 AS vazeyat, code_chek, salmali FROM dbo.chek_vosolshode_shercat
+UNION ALL SELECT mablag, sh_chek, date_chek, date_pay, code_bank, name_bank, code_daryaft, name_daryaft, pay, sanad_pay, NULL AS sanad_vosol, sanad_bargasht, 3 AS vazeyat, code_chek, salmali FROM dbo.chek_bargashty_shercat
 GO
 
 -- Numbers of receipts, payments and vouchers of each fiscal year (used to find the last dates).
