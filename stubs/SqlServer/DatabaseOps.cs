@@ -171,7 +171,7 @@ public sealed partial class Engine
         if (o.Kind != ObjKind.Table) throw new SqlError(208, 16, $"Invalid object name '{ObjText(ib.To)}'.");
         var cols = ib.ColumnDefinitions.Select(c => c.Column.ColumnIdentifier.Value).ToList();
         bool keep = true; // SqlBulkCopy itself leaves the identity column out unless KeepIdentity is set
-        PendingBulk = (o.Table, cols, keep);
+        PendingBulk = (o.Table, cols, keep, ib.Options.Any(x => x.OptionKind == BulkInsertOptionKind.FireTriggers));
         Done(0, 0, false);
     }
 
@@ -179,7 +179,7 @@ public sealed partial class Engine
     public long BulkLoad(byte[] body)
     {
         if (PendingBulk == null) throw new SqlError(4804, 16, "While reading current row from host, a premature end-of-message was encountered--an incoming ROW or NBC token was not properly terminated.");
-        var (t, names, keep) = PendingBulk.Value;
+        var (t, names, keep, fire) = PendingBulk.Value;
         PendingBulk = null;
         var r = new BodyReader(body);
         var types = new List<BodyReader.WireType>();
@@ -187,6 +187,8 @@ public sealed partial class Engine
         long count = 0;
         bool own = TranCount == 0;
         if (own) Server.Exec(Conn, "BEGIN IMMEDIATE");
+        var triggers = fire ? TriggersOn(t) : null; // SqlBulkCopy fires triggers only with FireTriggers, as on SQL Server
+        long before = triggers == null ? 0 : MaxRowid(t);
         try
         {
             SqliteCommand ins = null;
@@ -228,6 +230,7 @@ public sealed partial class Engine
                 else if (tok is 0xFD or 0xFE or 0xFF) break;
                 else throw new SqlError(4804, 16, $"Unexpected token 0x{tok:X2} in the bulk-load stream.");
             }
+            if (triggers != null) FireInsertTriggers(t, triggers, before);
             if (own) Server.Exec(Conn, "COMMIT");
         }
         catch

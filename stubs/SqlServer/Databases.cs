@@ -94,7 +94,8 @@ public sealed class Server
     public static void EnsureSystemTables(SqliteConnection c, string schema)
     {
         Exec(c, $"CREATE TABLE IF NOT EXISTS {schema}.__identity(tbl TEXT COLLATE NOCASE PRIMARY KEY, col TEXT, seed INTEGER, incr INTEGER, last INTEGER);" +
-                $"CREATE TABLE IF NOT EXISTS {schema}.__modules(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT, created TEXT)");
+                $"CREATE TABLE IF NOT EXISTS {schema}.__modules(name TEXT COLLATE NOCASE PRIMARY KEY, type TEXT, definition TEXT, created TEXT);" +
+                $"CREATE TABLE IF NOT EXISTS {schema}.__triggers(name TEXT COLLATE NOCASE PRIMARY KEY, tbl TEXT COLLATE NOCASE, definition TEXT)");
     }
 
     public static void Exec(SqliteConnection c, string sql, params (string, object)[] ps)

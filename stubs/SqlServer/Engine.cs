@@ -35,7 +35,7 @@ public sealed partial class Engine : IDisposable
     public TokenWriter W;
     public bool InProc;
     string curText = "";
-    public (TableInfo table, List<string> cols, bool keepIdentity)? PendingBulk;
+    public (TableInfo table, List<string> cols, bool keepIdentity, bool fireTriggers)? PendingBulk;
     int depth;
 
     public Engine(Server srv, int spid) { Srv = srv; Spid = spid; }
@@ -146,7 +146,7 @@ public sealed partial class Engine : IDisposable
     public ObjRef ResolveParts(string db, string sch, string name)
     {
         CheckVersion();
-        if (name.StartsWith("#"))
+        if (name.StartsWith("#") || (inTrigger && db == null && sch == null && name.Equals("inserted", StringComparison.OrdinalIgnoreCase)))
         {
             var tt = Catalog.Table(Conn, "temp", name);
             return tt == null ? new ObjRef { Kind = ObjKind.Missing, Name = name, Schema = "temp" } : new ObjRef { Kind = ObjKind.Table, Schema = "temp", Name = tt.Name, Table = tt, Db = "tempdb" };

@@ -234,7 +234,9 @@ public sealed partial class Engine
             case DropFunctionStatement df: DropModules(df.Objects, df.IsIfExists, "function"); return;
             case CreateIndexStatement ci: CreateIndex(ci); return;
             case DropIndexStatement: case AlterIndexStatement: case CreateStatisticsStatement: case UpdateStatisticsStatement: return;
-            case TriggerStatementBody: case DropTriggerStatement: case EnableDisableTriggerStatement: return;
+            case TriggerStatementBody tb: SaveTrigger(tb); return;
+            case DropTriggerStatement dtr: foreach (var so in dtr.Objects) DropTrigger(SchemaFor(so.DatabaseIdentifier?.Value), so.BaseIdentifier.Value); Done(0, 0, false); return;
+            case EnableDisableTriggerStatement: return;
             case ExecuteStatement ex: Execute(ex.ExecuteSpecification); return;
             case DbccStatement db: Dbcc(db); return;
             case BackupDatabaseStatement bk: Backup(bk); return;
@@ -458,20 +460,24 @@ public sealed partial class Engine
             case ExecuteInsertSource eis:
                 {
                     var captured = CaptureExecute(eis.Execute);
-                    int total = 0;
-                    foreach (var row in captured)
+                    int total = Inserting(t, () =>
                     {
-                        using var c = Conn.CreateCommand();
-                        c.CommandText = $"INSERT INTO {target} {colList} VALUES ({string.Join(", ", cols.Select((_, i) => "@p" + i))})";
-                        for (int i = 0; i < cols.Count; i++) c.Parameters.AddWithValue("@p" + i, cols[i].Type.Coerce(i < row.Length ? row[i] : null) ?? DBNull.Value);
-                        try { total += c.ExecuteNonQuery(); } catch (SqliteException ex) { throw Map(ex); }
-                    }
+                        int k = 0;
+                        foreach (var row in captured)
+                        {
+                            using var c = Conn.CreateCommand();
+                            c.CommandText = $"INSERT INTO {target} {colList} VALUES ({string.Join(", ", cols.Select((_, i) => "@p" + i))})";
+                            for (int i = 0; i < cols.Count; i++) c.Parameters.AddWithValue("@p" + i, cols[i].Type.Coerce(i < row.Length ? row[i] : null) ?? DBNull.Value);
+                            try { k += c.ExecuteNonQuery(); } catch (SqliteException ex) { throw Map(ex); }
+                        }
+                        return k;
+                    });
                     AfterInsert(t, total);
                     return;
                 }
             default: throw new SqlError(40000, 16, "Unsupported INSERT source.");
         }
-        int n = NonQuery(sql);
+        int n = Inserting(t, () => NonQuery(sql));
         AfterInsert(t, n);
     }
 
@@ -782,6 +788,7 @@ public sealed partial class Engine
             }
             Server.Exec(Conn, $"DROP TABLE {o.Schema}.{Q(o.Table.Name)}");
             try { Server.Exec(Conn, $"DELETE FROM {o.Schema}.__identity WHERE tbl=@t", ("@t", o.Table.Name)); } catch (SqliteException) { }
+            try { Server.Exec(Conn, $"DELETE FROM {o.Schema}.__triggers WHERE tbl=@t", ("@t", o.Table.Name)); } catch (SqliteException) { }
             Bump();
         }
         Done(0, 0, false);
@@ -845,6 +852,90 @@ public sealed partial class Engine
             Bump();
         }
         Done(0, 0, false);
+    }
+
+    // ------------------------------------------------------------ triggers
+    // An AFTER (FOR) INSERT trigger is kept in __triggers with its table; other kinds are accepted and
+    // not kept. After each INSERT into the table its body runs, with the rows just added (rowids above
+    // the table's largest before the insert: no stand-in table has an INTEGER PRIMARY KEY rowid alias)
+    // as `inserted`, a temp table. A statement in a trigger fires no trigger (nested triggers off).
+    bool inTrigger;
+
+    void SaveTrigger(TriggerStatementBody tb)
+    {
+        var name = tb.Name.BaseIdentifier.Value;
+        if (tb.TriggerObject.TriggerScope != TriggerScope.Normal || tb.TriggerType == TriggerType.InsteadOf || !tb.TriggerActions.Any(a => a.TriggerActionType == TriggerActionType.Insert))
+        { DropTrigger(SchemaFor(tb.Name.DatabaseIdentifier?.Value), name); Done(0, 0, false); return; }
+        var o = ResolveObject(tb.TriggerObject.Name);
+        if (o.Kind != ObjKind.Table) throw new SqlError(8197, 16, $"The object '{ObjText(tb.TriggerObject.Name)}' does not exist or is invalid for this operation.");
+        Server.Exec(Conn, $"INSERT OR REPLACE INTO {o.Schema}.__triggers(name, tbl, definition) VALUES(@n, @t, @d)", ("@n", name), ("@t", o.Table.Name), ("@d", Frag(tb)));
+        Done(0, 0, false);
+    }
+
+    void DropTrigger(string schema, string name)
+    {
+        if (schema != null && schema != "temp") Server.Exec(Conn, $"DELETE FROM {schema}.__triggers WHERE name=@n", ("@n", name));
+    }
+
+    List<string> TriggersOn(TableInfo t)
+    {
+        if (inTrigger || t.Schema == "temp") return null;
+        using var c = Conn.CreateCommand();
+        c.CommandText = $"SELECT definition FROM {t.Schema}.__triggers WHERE tbl=@t";
+        c.Parameters.AddWithValue("@t", t.Name);
+        var defs = new List<string>();
+        using (var r = c.ExecuteReader()) while (r.Read()) defs.Add(r.GetString(0));
+        return defs.Count > 0 ? defs : null;
+    }
+
+    long MaxRowid(TableInfo t) => System.Convert.ToInt64(Server.Scalar(Conn, $"SELECT max(rowid) FROM {t.Schema}.{Q(t.Name)}") ?? 0L);
+
+    /// <summary>Runs insert and then the table's INSERT triggers; an error in either undoes both.</summary>
+    int Inserting(TableInfo t, Func<int> insert)
+    {
+        var defs = TriggersOn(t);
+        if (defs == null) return insert();
+        long before = MaxRowid(t);
+        Server.Exec(Conn, "SAVEPOINT __trigger");
+        try
+        {
+            int n = insert();
+            FireInsertTriggers(t, defs, before);
+            Server.Exec(Conn, "RELEASE __trigger");
+            return n;
+        }
+        catch
+        {
+            try { Server.Exec(Conn, "ROLLBACK TO __trigger"); Server.Exec(Conn, "RELEASE __trigger"); } catch (SqliteException) { }
+            throw;
+        }
+    }
+
+    void FireInsertTriggers(TableInfo t, List<string> defs, long before)
+    {
+        var (savedVars, savedText, savedDb, savedNoCount, savedProc) = (Vars, curText, ctxDb, NoCount, InProc);
+        var cols = t.Cols.Select(c => { var d = c.Clone(); d.Pk = 0; d.Default = null; return d; }).ToList();
+        try
+        {
+            Server.Exec(Conn, "DROP TABLE IF EXISTS temp.\"inserted\"");
+            Server.Exec(Conn, Catalog.CreateSql("temp", "inserted", cols, null));
+            Server.Exec(Conn, $"INSERT INTO temp.\"inserted\" SELECT {string.Join(", ", cols.Select(c => Q(c.Name)))} FROM {t.Schema}.{Q(t.Name)} WHERE rowid > @b", ("@b", before));
+            inTrigger = true; InProc = true;
+            var db = DbOfSchema(t.Schema);
+            foreach (var def in defs)
+            {
+                var tb = FirstStatement<TriggerStatementBody>(ParseDef(def));
+                Vars = new(StringComparer.OrdinalIgnoreCase); curText = def; ctxDb = db.Equals(Db, StringComparison.OrdinalIgnoreCase) ? null : db;
+                try { foreach (var st in tb.StatementList.Statements) RunStatement(st); }
+                catch (ReturnSignal) { }
+            }
+        }
+        finally
+        {
+            inTrigger = false;
+            (Vars, curText, ctxDb, NoCount, InProc) = (savedVars, savedText, savedDb, savedNoCount, savedProc);
+            Server.Exec(Conn, "DROP TABLE IF EXISTS temp.\"inserted\"");
+        }
     }
 
     // ------------------------------------------------------------ transactions
