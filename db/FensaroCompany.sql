@@ -3342,20 +3342,21 @@ CREATE TABLE [dbo].[p_M_Mohasebe_Hogog_sarbarg] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_HogogShowKoliFuShow] (
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
+    -- The payroll lists fill it with INSERT ... SELECT by position, in this order.
+    [olaviat] nvarchar(50) NULL,
     [code_estakhdam] int NULL,
-    [name_amalkar] nvarchar(200) NULL,
+    [sal_jari] int NULL,
+    [mah_jari] int NULL,
     [code_p] nvarchar(20) NULL,
+    [name_amalkar] nvarchar(200) NULL,
+    [magdar] numeric(18, 0) NULL,
+    [noe_amalkar] nvarchar(50) NULL,
+    [noe] smallint NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
-    [sal_jari] int NULL,
-    [mah_jari] int NULL,
-    [magdar] numeric(18, 0) NULL,
-    [noe_amalkar] nvarchar(50) NULL,
-    [olaviat] nvarchar(50) NULL,
-    [noe] smallint NULL
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
 )
 GO
 
@@ -6166,21 +6167,23 @@ GO
 
 -- Pay results of month @sal/@mah for the village @code_da/@code_dy (payroll lists G_Frm_M_List*:
 -- olaviat, code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe and the
--- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them; @olaviat > 0 keeps that
--- calculation run only.
-CREATE FUNCTION [dbo].[p_M_Mohasebe_HogogShowKoliFu] (@code_da char(10), @code_dy nvarchar(50), @olaviat int, @sal int, @mah int)
+-- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them. @code_estakhdam is the
+-- employment type (te1 of the payroll reports, t1 of M_Frm_As_Asnad_Riz); 0 in it, in @sal or in
+-- @mah takes every type, year or month (G_Frm_M_gozaresh_Hogog_M1 passes month 0 for the whole year,
+-- M_Frm_As_Pardakht_Hogog_Per1A 0, 0, 0 for every period).
+CREATE FUNCTION [dbo].[p_M_Mohasebe_HogogShowKoliFu] (@code_da char(10), @code_dy nvarchar(50), @code_estakhdam int, @sal int, @mah int)
 RETURNS table AS RETURN (
 SELECT h.olaviat, h.code_estakhdam, h.sal_jari, h.mah_jari, h.code_p, h.name_amalkar, h.magdar, h.noe_amalkar,
        '1' AS Noe, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
 FROM dbo.p_M_Mohasebe_Hogog AS h
-WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.sal_jari = @sal AND h.mah_jari = @mah
-  AND h.name_amalkar <> N'معوقه' AND (@olaviat = 0 OR h.olaviat = @olaviat)
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND (@sal = 0 OR h.sal_jari = @sal) AND (@mah = 0 OR h.mah_jari = @mah)
+  AND h.name_amalkar <> N'معوقه' AND (@code_estakhdam = 0 OR h.code_estakhdam = @code_estakhdam)
 UNION ALL
 SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.code_p, m.name_amalkar, m.magdar, m.noe_amalkar,
        '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
 FROM dbo.p_M_Mohasebe_Moavage AS m
-WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND m.sal_jari = @sal AND m.mah_jari = @mah
-  AND (@olaviat = 0 OR m.olaviat = @olaviat))
+WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND (@sal = 0 OR m.sal_jari = @sal) AND (@mah = 0 OR m.mah_jari = @mah)
+  AND (@code_estakhdam = 0 OR m.code_estakhdam = @code_estakhdam))
 GO
 
 -- Arrears (moavage) paid in month @sal/@mah for the village @code_da/@code_dy (G_Frm_M_ListBime2).
