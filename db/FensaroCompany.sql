@@ -6167,7 +6167,8 @@ GO
 
 -- Pay results of month @sal/@mah for the village @code_da/@code_dy (payroll lists G_Frm_M_List*:
 -- olaviat, code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe and the
--- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them. @code_estakhdam is the
+-- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them (arrears under the month
+-- that paid them, sal_moaser/mah_moaser). @code_estakhdam is the
 -- employment type (te1 of the payroll reports, t1 of M_Frm_As_Asnad_Riz); 0 in it, in @sal or in
 -- @mah takes every type, year or month (G_Frm_M_gozaresh_Hogog_M1 passes month 0 for the whole year,
 -- M_Frm_As_Pardakht_Hogog_Per1A 0, 0, 0 for every period).
@@ -6179,21 +6180,26 @@ FROM dbo.p_M_Mohasebe_Hogog AS h
 WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND (@sal = 0 OR h.sal_jari = @sal) AND (@mah = 0 OR h.mah_jari = @mah)
   AND h.name_amalkar <> N'معوقه' AND (@code_estakhdam = 0 OR h.code_estakhdam = @code_estakhdam)
 UNION ALL
-SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.code_p, m.name_amalkar, m.magdar, m.noe_amalkar,
+SELECT m.olaviat, m.code_estakhdam, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar, m.magdar, m.noe_amalkar,
        '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
 FROM dbo.p_M_Mohasebe_Moavage AS m
-WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND (@sal = 0 OR m.sal_jari = @sal) AND (@mah = 0 OR m.mah_jari = @mah)
+WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND (@sal = 0 OR m.sal_moaser = @sal) AND (@mah = 0 OR m.mah_moaser = @mah)
   AND (@code_estakhdam = 0 OR m.code_estakhdam = @code_estakhdam))
 GO
 
--- Arrears (moavage) paid in month @sal/@mah for the village @code_da/@code_dy (G_Frm_M_ListBime2).
-CREATE FUNCTION [dbo].[p_M_Mohasebe_Moavage_ShowFu] (@code_da char(10), @code_dy nvarchar(50), @olaviat int, @sal int, @mah int)
+-- Arrears (moavage) paid in month @sal/@mah (sal_moaser/mah_moaser: the run that computed them, as
+-- F_Frm_Ev_Etelaate_Mahane2 and G_Frm_M_gozaresh_Hogog_M0A read them; sal_jari/mah_jari is the month
+-- they make up) for the village @code_da/@code_dy and employment type @code_estakhdam
+-- (G_Frm_M_ListBime2, G_Frm_M_gozaresh_Hogog_M0A); 0 takes every type, year or month, and village
+-- '0' every village (M_Frm_As_Pardakht_Hogog1A, Frm_MogayesePhishVaSanad match on code_p).
+CREATE FUNCTION [dbo].[p_M_Mohasebe_Moavage_ShowFu] (@code_da char(10), @code_dy nvarchar(50), @code_estakhdam int, @sal int, @mah int)
 RETURNS table AS RETURN (
 SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar,
        m.magdar, m.noe_amalkar, '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
 FROM dbo.p_M_Mohasebe_Moavage AS m
-WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND m.sal_jari = @sal AND m.mah_jari = @mah
-  AND (@olaviat = 0 OR m.olaviat = @olaviat))
+WHERE (@code_da = '0' OR m.code_da = @code_da) AND (@code_dy = N'0' OR m.code_dy = @code_dy)
+  AND (@sal = 0 OR m.sal_moaser = @sal) AND (@mah = 0 OR m.mah_moaser = @mah)
+  AND (@code_estakhdam = 0 OR m.code_estakhdam = @code_estakhdam))
 GO
 
 -- Staff whose last salary decree up to @dat_payan puts them on medical or unpaid leave from a date up
