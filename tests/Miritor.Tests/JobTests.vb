@@ -293,6 +293,42 @@ Partial Public Class PayrollTests
         End Try
     End Sub
 
+    ' The overall payroll list, opened from the salary list's button, puts each person's calculated
+    ' pay and tax (read through p_M_Mohasebe_HogogShowKoliFu) under their columns.
+    <Fact>
+    Public Sub OverallPayrollListShowsPayAndTaxPerPerson()
+        SignIn()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Query("insert into p_etlate_persnel(code_p,name_p,family_p,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'رضا',N'نوری',1,0,'0','0','0','0',@p1)", code, Scope)
+        For Each pay In {({"sum_mazaya", "جمع مزایا", "25000000"}), ({"mablag_maliat", "مالیات", "1200000"}), ({"sum_daryafti", "خالص پرداختی", "23800000"})}
+            Query("insert into p_M_Mohasebe_Hogog(sal_jari,mah_jari,code_p,noe_amalkar,name_amalkar,magdar,olaviat,code_estakhdam,noe,code_a,code_sh,code_b,code_da,code_dy) values(1402,5,@p0,@p2,@p3,@p4,'1',12,1,'0','0','0','0',@p1)", code, Scope, pay(0), pay(1), CDec(pay(2)))
+        Next
+        ' The list reads the salary list's default instance (My.Forms), as when opened from it.
+        Dim all As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim forms As Object = GetType(F_Frm_Ev_Ahkam).Assembly.GetType("Miritor.My.MyProject").GetProperty("Forms", all).GetValue(Nothing)
+        Dim owner As Form = CType(forms.GetType().GetProperty("G_Frm_M_gozaresh_Hogog01a", all).GetValue(forms), Form)
+        Dim f As New Frm_M_gozaresh_Hogog_MKol
+        Try
+            owner.Show()
+            Application.DoEvents()
+            Field(Of Control)(owner, "te1").Text = "12"
+            Field(Of Control)(owner, "t1").Text = "1402"
+            Field(Of ComboBox)(owner, "c1").SelectedIndex = 4
+            Run(owner, "dg2_show")
+            Application.RaiseIdle(EventArgs.Empty)
+            f.Show()
+            Application.DoEvents()
+            Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).Trim() = code)
+            Assert.Equal(1200000.0, CDbl(row.Cells("mablag_maliat").Value))
+            Assert.Equal(25000000.0, CDbl(row.Cells("sum_mazaya").Value))
+            Assert.Equal(23800000.0, CDbl(row.Cells("sum_daryafti").Value))
+        Finally
+            f.Close()
+            owner.Close()
+        End Try
+    End Sub
+
     ' An employment decree saved from the decree form's details page, with its years of service.
     <Fact>
     Public Sub EmploymentDecreeIsSaved()
