@@ -1,15 +1,6 @@
 ''' <summary>
-''' Form_entakhab_kala: a form other forms open; it holds the controls and values they set and read.
+''' Form_entakhab_kala: the goods picker (انتخاب کالا) of this program, Form_select_kalaa.
 ''' </summary>
 Public Class Form_entakhab_kala
-    Inherits System.Windows.Forms.Form
-
-
-    Public Sub New()
-        Name = "Form_entakhab_kala"
-        Text = "Form_entakhab_kala"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
-    End Sub
+    Inherits Form_select_kalaa
 End Class

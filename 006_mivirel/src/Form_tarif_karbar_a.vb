@@ -1,27 +1,26 @@
 ''' <summary>
-''' Form_tarif_karbar_a: a form other forms open; it holds the controls and values they set and read.
+''' Form_tarif_karbar_a: the warehouse users (vorod: code, name, password) of the suite's
+''' Fensaro.Form_tarif_karbar_a, on this program's own connection; Form_karbara fills its code and
+''' name boxes from the chosen row.
 ''' </summary>
 Public Class Form_tarif_karbar_a
-    Inherits System.Windows.Forms.Form
+    Inherits Fensaro.Form_tarif_karbar_a
 
-    Friend WithEvents TextBox1 As TextBox
-    Friend WithEvents TextBox2 As TextBox
+    ''' <summary>The code box (the first of the base form's boxes).</summary>
+    Public ReadOnly Property TextBox1 As TextBox
+        Get
+            Return Controls.OfType(Of TextBox)()(0)
+        End Get
+    End Property
 
-    Public Sub New()
-        Dim flow As New FlowLayoutPanel
-        flow.Dock = DockStyle.Fill
-        flow.AutoScroll = True
-        TextBox1 = New TextBox
-        TextBox1.Name = "TextBox1"
-        flow.Controls.Add(TextBox1)
-        TextBox2 = New TextBox
-        TextBox2.Name = "TextBox2"
-        flow.Controls.Add(TextBox2)
-        Controls.Add(flow)
-        Name = "Form_tarif_karbar_a"
-        Text = "Form_tarif_karbar_a"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
-    End Sub
+    ''' <summary>The name box (the second).</summary>
+    Public ReadOnly Property TextBox2 As TextBox
+        Get
+            Return Controls.OfType(Of TextBox)()(1)
+        End Get
+    End Property
+
+    Protected Overrides Function Connection() As SqlClient.SqlConnection
+        Return ClsFunction.setcon()
+    End Function
 End Class
