@@ -1,15 +1,12 @@
 ''' <summary>
-''' Form_Budget_Masarefp: a form other forms open; it holds the controls and values they set and read.
+''' Form_Budget_Masarefp: the proposed (پیشنهادی) multi-year commitments. Form_Budget_Masaref2 does that
+''' job when its noe_form is "Budget_Pishnahadi" (the menu sets the other modes), so it is that form in
+''' that mode.
 ''' </summary>
 Public Class Form_Budget_Masarefp
-    Inherits System.Windows.Forms.Form
-
+    Inherits Form_Budget_Masaref2
 
     Public Sub New()
-        Name = "Form_Budget_Masarefp"
-        Text = "Form_Budget_Masarefp"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
+        noe_form = "Budget_Pishnahadi"
     End Sub
 End Class

@@ -1,15 +1,7 @@
 ''' <summary>
-''' Form_Search_Hesab: a form other forms open; it holds the controls and values they set and read.
+''' Form_Search_Hesab: the account search (جستجوی حساب). Its form stands in Form_Search_HesabD, whose
+''' designer names it Form_Search_Hesab; this class is that form under the name its callers use.
 ''' </summary>
 Public Class Form_Search_Hesab
-    Inherits System.Windows.Forms.Form
-
-
-    Public Sub New()
-        Name = "Form_Search_Hesab"
-        Text = "Form_Search_Hesab"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
-    End Sub
+    Inherits Form_Search_HesabD
 End Class

@@ -1,23 +1,7 @@
 ''' <summary>
-''' Form_bastan_hasabKh: a form other forms open; it holds the controls and values they set and read.
+''' Form_bastan_hasabKh: closing the temporary accounts when NoeVorod is 1. Form_bastan_hasabKhB does
+''' that job (with the same TextBoxX2 for the voucher number the voucher forms read), so it is that form.
 ''' </summary>
 Public Class Form_bastan_hasabKh
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents TextBoxX2 As TextBox
-
-    Public Sub New()
-        Dim flow As New FlowLayoutPanel
-        flow.Dock = DockStyle.Fill
-        flow.AutoScroll = True
-        TextBoxX2 = New TextBox
-        TextBoxX2.Name = "TextBoxX2"
-        flow.Controls.Add(TextBoxX2)
-        Controls.Add(flow)
-        Name = "Form_bastan_hasabKh"
-        Text = "Form_bastan_hasabKh"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
-    End Sub
+    Inherits Form_bastan_hasabKhB
 End Class

@@ -1,23 +1,8 @@
 ''' <summary>
-''' Form_bastan_hasabSh: a form other forms open; it holds the controls and values they set and read.
+''' Form_bastan_hasabSh: closing the temporary accounts (بستن حساب های موقت) when NoeMali is not 3.
+''' Form_bastan_hasabDeh does that job for every NoeMali (with the same TextBoxX2 for the voucher
+''' number the voucher forms read), so it is that form.
 ''' </summary>
 Public Class Form_bastan_hasabSh
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents TextBoxX2 As TextBox
-
-    Public Sub New()
-        Dim flow As New FlowLayoutPanel
-        flow.Dock = DockStyle.Fill
-        flow.AutoScroll = True
-        TextBoxX2 = New TextBox
-        TextBoxX2.Name = "TextBoxX2"
-        flow.Controls.Add(TextBoxX2)
-        Controls.Add(flow)
-        Name = "Form_bastan_hasabSh"
-        Text = "Form_bastan_hasabSh"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
-    End Sub
+    Inherits Form_bastan_hasabDeh
 End Class
