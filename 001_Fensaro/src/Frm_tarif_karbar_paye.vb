@@ -9,8 +9,9 @@ Imports System.Data.SqlClient
 Public Class Frm_tarif_karbar_paye
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextBox1 As New TextBox
-    Friend WithEvents TextBox2 As New TextBox
+    ' Public: the warehouse program's user list (mivirel's Form_karbara) fills code and name too.
+    Public WithEvents TextBox1 As New TextBox
+    Public WithEvents TextBox2 As New TextBox
     Friend WithEvents TextBox3 As New TextBox
     Friend WithEvents ButtonSave As New Button
 
