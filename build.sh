@@ -71,15 +71,23 @@ cp -f bin/data/DataEmpty/FENSARO_Data.mdf bin/data/FENSARO_Data.mdf
 export MONO_IOMAP=all
 export NTLM_USER_FILE="$ROOT/obj/sqldata/ntlm_user"
 bash stubs/SqlServer/start.sh || fail=1
+# One virtual display for the whole run: Xvfb picks a free display number and writes it to
+# -displayfd once it accepts connections; every test project then runs on it.
+rm -f obj/display
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>obj/display 2>obj/xvfb.log &
+xvfb=$!
+for _ in $(seq 1 100); do [ -s obj/display ] && break; kill -0 $xvfb 2>/dev/null || break; sleep 0.2; done
+if [ -s obj/display ]; then export DISPLAY=":$(head -1 obj/display)"; else echo "Xvfb did not start"; cat obj/xvfb.log; fail=1; fi
 passed=0; failed=0
 for t in tests/*/*.??proj; do
   [ -e "$t" ] || continue
-  xvfb-run -a dotnet test -nologo "$t" 2>&1 | tee obj/test.log || fail=1
+  dotnet test -nologo "$t" 2>&1 | tee obj/test.log || fail=1
   line=$(grep -E "(Passed|Failed)! +- Failed: +[0-9]+, Passed: +[0-9]+" obj/test.log | tail -1)
   if [ -z "$line" ]; then fail=1; continue; fi
   failed=$((failed + $(echo "$line" | sed -E 's/.*Failed: +([0-9]+),.*/\1/')))
   passed=$((passed + $(echo "$line" | sed -E 's/.*Passed: +([0-9]+),.*/\1/')))
 done
+kill $xvfb 2>/dev/null; wait $xvfb 2>/dev/null
 bash stubs/SqlServer/stop.sh
 echo "$passed passed, $failed failed"
 [ $failed = 0 ] || fail=1
