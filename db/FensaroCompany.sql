@@ -2742,7 +2742,8 @@ CREATE TABLE [dbo].[p_estekhdam] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [NoeEstekhdamAsli] nvarchar(50) NULL,
-    [SabtSanad] int NULL
+    [SabtSanad] int NULL,
+    [NoeEstekhdamPakna] int NOT NULL DEFAULT ((0))
 )
 GO
 
@@ -2911,7 +2912,8 @@ CREATE TABLE [dbo].[p_Ev_Ahkam_Sayer] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [Pasandaz] int NULL,
-    [code_kargah] nvarchar(50) NULL
+    [code_kargah] nvarchar(50) NULL,
+    [mafiatBaz] int NOT NULL DEFAULT ((0))
 )
 GO
 
@@ -3067,12 +3069,13 @@ CREATE TABLE [dbo].[p_hageBime_taminEjtemai] (
 )
 GO
 
+-- nerkh: a bracket's rate in percent (the default table of group 1 has 7.5).
 CREATE TABLE [dbo].[p_jadval_peyvastmaliat] (
     [code_peyvast] int NULL,
     [code_makhfi] int NULL,
     [mablag_az] numeric(18, 0) NULL,
     [mablag_ta] numeric(18, 0) NULL,
-    [nerkh] int NULL,
+    [nerkh] decimal(5, 2) NULL,
     [Sabt] bit NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
@@ -4468,9 +4471,11 @@ CREATE TABLE [dbo].[sod] (
 )
 GO
 
+-- DateH: the date of the release the sign-in stamps on a new company (version 1403008), which
+-- the payroll's monthly input reads as year/month.
 CREATE TABLE [dbo].[Soft_Version] (
     [Version] nvarchar(50) NULL,
-    [DateH] nvarchar(10) NULL,
+    [DateH] nvarchar(10) NULL DEFAULT ('1403/01/01'),
     [EditeBodje] int NULL DEFAULT ((0)),
     [EditeBodje1401] int NULL DEFAULT ((0)),
     [DateDarGozaresh] int NULL DEFAULT ((0)),
@@ -5837,51 +5842,51 @@ SELECT DISTINCT b.code_estekhdam,
 FROM dbo.p_av_karkard_khososiat AS b
 GO
 
--- The latest issue (year, month) of each name_Eydi per employment type in p_av_Eydi_khososiat.
+-- The latest issue (year, month) of each name_Eydi per employment type in p_av_Eydi_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_sal_sodereydi] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Eydi, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_Eydi, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_Eydi_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Eydi_khososiat AS x WHERE x.name_Eydi = k.name_Eydi AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_mazaya per employment type in p_av_mazaya_khososiat.
+-- The latest issue (year, month) of each name_mazaya per employment type in p_av_mazaya_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_sal_sodermazaya] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_mazaya, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_mazaya, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_mazaya_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_mazaya_khososiat AS x WHERE x.name_mazaya = k.name_mazaya AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_Sanavat per employment type in p_av_Sanavat_khososiat.
+-- The latest issue (year, month) of each name_Sanavat per employment type in p_av_Sanavat_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_sal_sodersanavat] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_Sanavat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_Sanavat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_Sanavat_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_Sanavat_khososiat AS x WHERE x.name_Sanavat = k.name_Sanavat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_karkard per employment type in p_av_karkard_khososiat.
+-- The latest issue (year, month) of each name_karkard per employment type in p_av_karkard_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_salsodore_karkard] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_karkard, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_karkard, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_karkard_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_karkard_khososiat AS x WHERE x.name_karkard = k.name_karkard AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_kosorat per employment type in p_av_kosorat_khososiat.
+-- The latest issue (year, month) of each name_kosorat per employment type in p_av_kosorat_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_salsodore_kosorat] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_kosorat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_kosorat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_kosorat_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_kosorat_khososiat AS x WHERE x.name_kosorat = k.name_kosorat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_taahodat per employment type in p_av_taahodat_khososiat.
+-- The latest issue (year, month) of each name_taahodat per employment type in p_av_taahodat_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_salsodore_taahodat] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_taahodat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_taahodat, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_taahodat_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_taahodat_khososiat AS x WHERE x.name_taahodat = k.name_taahodat AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
 
--- The latest issue (year, month) of each name_vam per employment type in p_av_vam_khososiat.
+-- The latest issue (year, month) of each name_vam per employment type in p_av_vam_khososiat, with its code (code_makhfi).
 CREATE VIEW [dbo].[p_max_salsodore_vam] AS
-SELECT DISTINCT k.sale_sodor, k.mahe_sodor, k.name_vam, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+SELECT DISTINCT k.code_makhfi, k.sale_sodor, k.mahe_sodor, k.name_vam, k.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_vam_khososiat AS k
 WHERE CAST(ISNULL(NULLIF(RTRIM(k.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(k.mahe_sodor), ''), '0') AS int) = (SELECT MAX(CAST(ISNULL(NULLIF(RTRIM(x.sale_sodor), ''), '0') AS int) * 100 + CAST(ISNULL(NULLIF(RTRIM(x.mahe_sodor), ''), '0') AS int)) FROM dbo.p_av_vam_khososiat AS x WHERE x.name_vam = k.name_vam AND x.code_estekhdam = k.code_estekhdam AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy)
 GO
@@ -6045,11 +6050,12 @@ WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
           AND x.sale_ejra * 100 + x.mahe_ejra <= @sal_rooz * 100 + @mah_rooz AND x.sale_sodor * 100 + x.mahe_sodor <= @sale_sodor * 100 + @mahe_sodor)
 GO
 
--- Benefits in force in month @sal_rooz/@mah_rooz, for the pay lines of decree @sh_hokm (F_Frm_Ev_Ahkam_Hogog).
+-- Benefits in force in month @sal_rooz/@mah_rooz, for the pay lines of decree @sh_hokm (F_Frm_Ev_Ahkam_Hogog,
+-- which reads column 11 as the name and column 12 as the employment type).
 CREATE PROCEDURE [dbo].[mazaya_motabar_Ev_Ahkam_Hogog] (@sal_rooz int, @mah_rooz int, @sh_hokm int) AS
-SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
+SELECT k.code_makhfi, m.noe_mazaya, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
        k.mabnaye_mohasebe, k.maliat, k.anbashtgar, k.entegal, k.estegrar,
-       k.name_mazaya, m.noe_mazaya, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
+       k.name_mazaya, k.code_estekhdam, m.olaviat, k.sal_etabar, k.mah_etabar, k.moavage_sale_jari, k.moavage_na_pazir,
        k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
 FROM dbo.p_av_mazaya_khososiat AS k
      INNER JOIN dbo.p_av_moarefi_mazaya AS m ON m.name_mazaya = k.name_mazaya AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
@@ -6743,15 +6749,12 @@ SELECT b.*,
 FROM dbo.[p_jadvale_maliati] AS b
 GO
 
+-- The brackets of each tax table (p_jadval_peyvastmaliat): the amount a bracket spans
+-- (mablag_mashmul) and the tax on all of it (maliat_joz), which the salary calculation adds up for
+-- the brackets below the one a taxable amount falls in.
 CREATE VIEW [dbo].[p_jadvale_peyvast_show] AS
-SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_peyvast],
-       CAST(NULL AS nvarchar(50)) AS [mablag_az],
-       CAST(NULL AS nvarchar(50)) AS [mablag_mashmul],
-       CAST(NULL AS nvarchar(50)) AS [mablag_ta],
-       CAST(NULL AS nvarchar(50)) AS [maliat_joz],
-       CAST(NULL AS nvarchar(50)) AS [nerkh]
-FROM dbo.[p_jadvale_peyvast] AS b
+SELECT b.*, b.mablag_ta - b.mablag_az AS [mablag_mashmul], (b.mablag_ta - b.mablag_az) * b.nerkh / 100 AS [maliat_joz]
+FROM dbo.[p_jadval_peyvastmaliat] AS b
 GO
 
 CREATE VIEW [dbo].[p_kargah_show] AS
@@ -7099,11 +7102,18 @@ WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.cod
 GO
 
 -- The chart of accounts of fiscal year @salmali (account pickers of Miritor:
--- Form_entakhab_hasab_asli_vabaste12 filters code_g, salmali and the organisation codes).
+-- Form_entakhab_hasab_asli_vabaste12 filters code_g, salmali and the organisation codes): each
+-- account's code and name (code_h, name_h), its moein (code_hm, name_m) and kol (code_hk, name_k).
 CREATE FUNCTION [dbo].[code_hasabF] (@salmali int, @code_dy nvarchar(50)) RETURNS table AS RETURN (
-SELECT c.code_h, c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.name_m, c.salmali, c.noe_vabaste,
+SELECT c.code_h, c.name_m AS name_h, m.code_h AS code_hm, m.name_m, k.code_h AS code_hk, k.name_k,
+       c.code_g, c.code_k, c.code_m, c.code_t, c.code_t2, c.salmali, c.noe_vabaste,
        c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy
-FROM dbo.code_hasab AS c WHERE c.salmali = @salmali)
+FROM dbo.code_hasab AS c
+     LEFT JOIN dbo.moein_hasab AS m ON c.code_m > 0 AND m.salmali = c.salmali AND m.code_g = c.code_g AND m.code_k = c.code_k AND m.code_m = c.code_m
+          AND m.code_a = c.code_a AND m.code_sh = c.code_sh AND m.code_b = c.code_b AND m.code_da = c.code_da AND m.code_dy = c.code_dy
+     LEFT JOIN dbo.kol_hasab AS k ON k.salmali = c.salmali AND k.code_g = c.code_g AND k.code_k = c.code_k
+          AND k.code_a = c.code_a AND k.code_sh = c.code_sh AND k.code_b = c.code_b AND k.code_da = c.code_da AND k.code_dy = c.code_dy
+WHERE c.salmali = @salmali)
 GO
 
 -- Accounts of fiscal year @salmali with the subsidiary (vabaste) accounts linked to them

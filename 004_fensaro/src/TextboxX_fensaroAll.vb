@@ -126,7 +126,8 @@ Public Class TextboxX_fensaroAll
     End Sub
 
     Private Sub Class1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.TextChanged
-        If myTypeAll = TypeAll.separators Then
+        ' PriceInt (an amount in whole rials, the decree's total pay) is shown and kept the same way.
+        If myTypeAll = TypeAll.separators Or myTypeAll = TypeAll.PriceInt Then
             ' Strips the commas and regroups the digits, so "1234567" shows as "1,234,567". A
             ' value of 0 formats as an empty string under this pattern.
             Me.Text = Format(Val(Replace(Me.Text, ",", "")), "###,###,###,###")

@@ -49,7 +49,8 @@ Public Class A_Frm_Tagvim
 
     ''' <summary>
     ''' Gives every employment type of the organisation a calendar for the chosen year where it has
-    ''' none: each month's days as working days, no holidays.
+    ''' none: each month's days as working days of 7 hours 20 minutes (the working day the decree
+    ''' form sets on every calendar of the village councils), no holidays.
     ''' </summary>
     Public Sub settagvim99()
         If id_salmali = 0 Then Exit Sub
@@ -62,7 +63,7 @@ Public Class A_Frm_Tagvim
             If Val(Cmd("select count(*) from p_tagvim_datagrid where" & Scope, code).ExecuteScalar & "") > 0 Then Continue For
             For mah As Integer = 1 To 12
                 Dim c As SqlCommand = Cmd("insert into p_tagvim_datagrid (salmali, code_estekhdam, mah, rooz, saat, dagige, Sabt, flag, tatilat, code_a, code_sh, code_b, code_da, code_dy) " & _
-                    "values (@salmali, @code_estekhdam, @mah, @rooz, 0, 0, 1, 0, '', @code_a, @code_sh, @code_b, @code_da, @code_dy)", code)
+                    "values (@salmali, @code_estekhdam, @mah, @rooz, 7, 20, 1, 0, '', @code_a, @code_sh, @code_b, @code_da, @code_dy)", code)
                 c.Parameters.AddWithValue("@mah", mah)
                 c.Parameters.AddWithValue("@rooz", pc.GetDaysInMonth(sal, mah))
                 c.ExecuteNonQuery()

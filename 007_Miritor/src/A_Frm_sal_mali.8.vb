@@ -242,7 +242,7 @@ Partial Public Class A_Frm_sal_mali
         reset()
     End Sub
 
-    Private Sub Form_Estekhtam_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Estekhtam_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while the code box is disabled, and the message says the code is not
         ' saved.
         If TextBoxX1.Enabled = False Then
@@ -251,7 +251,7 @@ Partial Public Class A_Frm_sal_mali
         End If
     End Sub
 
-    Private Sub Form_Estekhtam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Estekhtam_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' F10 is marked handled so it does nothing on this form.
         If e.KeyCode = Keys.F10 Then e.Handled = True
@@ -280,7 +280,7 @@ Partial Public Class A_Frm_sal_mali
         End If
     End Sub
 
-    Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         reset()
 
 
@@ -306,7 +306,7 @@ Partial Public Class A_Frm_sal_mali
         End Try
     End Sub
 
-    Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try
             DataGridView1.CurrentRow.Selected = False
         Catch ex As Exception

@@ -221,7 +221,7 @@ Partial Public Class C_Frm_Etlate_persnel12
             allow_exit = False
         End If
     End Function
-    Private Sub Form_Mashagel_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Mashagel_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused outright while the code box is disabled.
         If TextBox1.Enabled = False Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -245,7 +245,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         set_data.code_dy = code_dy
         set_data.setSalmali(DateSalentekhabi)
     End Sub
-    Private Sub Form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Alt+F3 must be tested first and exit. Otherwise the plain F3 test below also matches it
         ' and opens the filter dialog.
         If e.KeyCode = Keys.F3 And e.Modifiers = Keys.Alt Then
@@ -287,7 +287,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         End If
     End Sub
 
-    Private Sub Form_Shown(sender As Object, e As EventArgs)
+    Private Sub Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Snapshot of the context at open, used to restore set_data on New and on close.
         code_a = set_data.code_a
         code_sh = set_data.code_sh

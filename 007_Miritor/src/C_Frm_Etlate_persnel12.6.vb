@@ -42,7 +42,7 @@ Partial Class C_Frm_Etlate_persnel12
         TextBox13.Clear()
     End Sub
 
-    Private Sub DataGridView1_Sorted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataGridView1_Sorted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.Sorted
         Try
         Catch ex As Exception
         End Try
@@ -174,7 +174,7 @@ Partial Class C_Frm_Etlate_persnel12
 
     End Sub
 
-    Private Sub BindingNavigator1_RefreshItems(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BindingNavigator1_RefreshItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles BindingNavigator1.RefreshItems
 
     End Sub
 
@@ -240,7 +240,7 @@ Partial Class C_Frm_Etlate_persnel12
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBox10.Focus()
     End Sub
 
-    Private Sub C_Frm_Etlate_persnel_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub C_Frm_Etlate_persnel_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' ButtonX10 stays visible only for user codes 100 and 110.
         If set_data.code_karbar <> 100 And set_data.code_karbar <> 110 Then ButtonX10.Visible = False
 

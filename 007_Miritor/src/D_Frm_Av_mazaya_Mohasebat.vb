@@ -95,6 +95,9 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
         ' The name filter is made as TextboxX_chekadAll1 (its TextChanged reruns onvan_select);
         ' onvan_select and the reset read it as TextboxX_fensaroAll1. One control under both names.
         TextboxX_fensaroAll1 = TextboxX_chekadAll1
+        ' The employment type box is made as TextboxX_chekadAll2; the element forms fill it as
+        ' TextboxX_fensaroAll2 before they show this form.
+        TextboxX_fensaroAll2 = TextboxX_chekadAll2
     End Sub
 
 End Class

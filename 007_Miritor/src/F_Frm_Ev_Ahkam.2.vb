@@ -86,6 +86,9 @@ Partial Public Class F_Frm_Ev_Ahkam
         ' Disposing the default instance makes the next reference create a fresh form, so no state
         ' carries over between openings.
         F_Frm_Ev_Ahkam_Moshakhasat.Dispose()
+        ' The pay and other-factors forms hide the details form while they show; under Mono the
+        ' details form then leaves this window disabled when it closes.
+        Enabled = True
 
         dg2_show()
 

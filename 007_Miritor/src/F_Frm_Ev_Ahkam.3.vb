@@ -520,6 +520,8 @@ Partial Public Class F_Frm_Ev_Ahkam
         End If
         F_Frm_Ev_Ahkam_Moshakhasat.ShowDialog()
         F_Frm_Ev_Ahkam_Moshakhasat.Dispose()
+        ' As after the details button: under Mono the hidden details form leaves this one disabled.
+        Enabled = True
 
     End Sub
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click

@@ -97,7 +97,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     ''' <summary>
     ''' Shortcut keys: F2 resets, F4 saves, F5 deletes, and F11 jumps to TextBoxX3.
     ''' </summary>
-    Private Sub Form_tarif_hasab_Vabaste_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_tarif_hasab_Vabaste_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F2 Then reset()
         If e.KeyCode = Keys.F4 Then sabt()
         If e.KeyCode = Keys.F5 Then del()
@@ -129,7 +129,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     End Sub
 
 
-    Private Sub Form_Tarif_Markaz_Hazine_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Tarif_Markaz_Hazine_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' This local s1 hides the field s1, so the field is not changed here.
         Dim s1 As String = ""
         ' For this one company name, the fiscal-year list is limited to codes above '12' or the

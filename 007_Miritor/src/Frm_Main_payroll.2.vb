@@ -119,7 +119,7 @@ Partial Public Class Frm_Main_payroll
         B_Frm_Mahal.Dispose()
     End Sub
 
-    Private Sub Frm_Main_payroll_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Frm_Main_payroll_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 

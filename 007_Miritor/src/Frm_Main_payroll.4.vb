@@ -31,7 +31,7 @@ Partial Public Class Frm_Main_payroll
 
 #Region "Evnt"
 
-    Private Sub Frm_Main_payroll_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub Frm_Main_payroll_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Me.Scroll
     End Sub
 
     ''' <summary>

@@ -26,13 +26,27 @@ Public Class SplashScreen1
     End Sub
 
     Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        ' Run once the window shows, inside its own modal loop.
-        BeginInvoke(New MethodInvoker(AddressOf RunJob))
+        ' Run once the window shows, inside its own modal loop, from a timer: a delegate posted
+        ' with BeginInvoke runs in another call context, where My.Forms holds new, unshown
+        ' instances instead of the windows that asked.
+        Dim start As New Timer With {.Interval = 1}
+        AddHandler start.Tick, Sub(s, a)
+                                   start.Dispose()
+                                   RunJob()
+                               End Sub
+        start.Start()
     End Sub
 
     Private Sub RunJob()
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
+        ' Under Mono a modal window disables the others through their Enabled property, and the
+        ' jobs test their window's buttons' Enabled first: the others are enabled while the job
+        ' runs, as under Windows, where they are disabled natively only.
+        Dim others As List(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Me AndAlso Not f.Enabled).ToList()
+        For Each f As Form In others
+            f.Enabled = True
+        Next
         Try
             Select Case noe
                 Case 1 : CalculateSalaryList()
@@ -54,6 +68,9 @@ Public Class SplashScreen1
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
+        For Each f As Form In others
+            If Not f.IsDisposed Then f.Enabled = False
+        Next
         Cursor = Cursors.Default
         noe = 0
         Close()

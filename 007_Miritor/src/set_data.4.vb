@@ -1,10 +1,54 @@
 Partial Public Class set_data
-    Public Shared id_salmali As Integer
-    Public Shared code_da As String
-    Public Shared code_sh As String
-    Public Shared code_a As String
-    Public Shared code_b As String
-    Public Shared code_dy As String
+    ' The chosen fiscal year and organisation are the session's own (Fensaro.set_data), which the
+    ' forms that import Fensaro read under the same names.
+    Public Shared Property id_salmali As Integer
+        Get
+            Return Fensaro.set_data.id_salmali
+        End Get
+        Set(ByVal value As Integer)
+            Fensaro.set_data.id_salmali = value
+        End Set
+    End Property
+    Public Shared Property code_da As String
+        Get
+            Return Fensaro.set_data.code_da
+        End Get
+        Set(ByVal value As String)
+            Fensaro.set_data.code_da = value
+        End Set
+    End Property
+    Public Shared Property code_sh As String
+        Get
+            Return Fensaro.set_data.code_sh
+        End Get
+        Set(ByVal value As String)
+            Fensaro.set_data.code_sh = value
+        End Set
+    End Property
+    Public Shared Property code_a As String
+        Get
+            Return Fensaro.set_data.code_a
+        End Get
+        Set(ByVal value As String)
+            Fensaro.set_data.code_a = value
+        End Set
+    End Property
+    Public Shared Property code_b As String
+        Get
+            Return Fensaro.set_data.code_b
+        End Get
+        Set(ByVal value As String)
+            Fensaro.set_data.code_b = value
+        End Set
+    End Property
+    Public Shared Property code_dy As String
+        Get
+            Return Fensaro.set_data.code_dy
+        End Get
+        Set(ByVal value As String)
+            Fensaro.set_data.code_dy = value
+        End Set
+    End Property
     Public Shared Function setSalmali(ByVal DateSal) As Integer
         Dim dt As New DataTable
         ' Only the first four characters of shoro are compared with DateSal as text. Single quotes

@@ -113,8 +113,17 @@ Partial Public Class set_data
     ''' Fensaro (the payroll window not yet shown), the payroll window then opens for it.
     ''' </summary>
     Public Shared Sub Lode()
+        Dim council As String = code_a & "/" & code_sh & "/" & code_b & "/" & code_da & "/" & code_dy
         Form_Tarif_Deh_a.ShowDialog()
         Form_Tarif_Deh_a.Dispose()
+        ' Another council: the previous council's fiscal year is not its own. Its year of today's
+        ' Shamsi year is taken, as the payroll window takes it at its start, and the accounting
+        ' program (whose session the forms that import calriro.set_data read) gets the council.
+        If council <> code_a & "/" & code_sh & "/" & code_b & "/" & code_da & "/" & code_dy Then
+            id_salmali = 0
+            setSalmali(Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 1, 4))
+            set_data_mali_shardari()
+        End If
         For Each f As Form In Application.OpenForms
             If TypeOf f Is Frm_Main_payroll AndAlso f.Visible Then Exit Sub
         Next

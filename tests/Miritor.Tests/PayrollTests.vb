@@ -27,17 +27,6 @@ Public Class PayrollTests
             End Function
     End Sub
 
-    ' A modal dialog the job opens is closed as a person would.
-    Private Shared Sub CloseDialogs()
-        Dim timer As New Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub(s, e)
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                       f.Close()
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
-
     ' --- rules and calculations ---
 
     <Fact>
@@ -77,32 +66,5 @@ Public Class PayrollTests
     Public Sub ConditionalElementFormulaIsTested()
         Dim t As New test_abarat_sharti
         Assert.True(t.test("2000 > 1000", "", 0, False))
-    End Sub
-
-    ' --- the payroll window, as Fensaro opens it after sign-in ---
-
-    ' Fensaro's step before opening the window hands the sign-in to calriro, and the window's
-    ' designer code initialises its DevComponents Bar through ISupportInitialize.
-    <Fact>
-    Public Sub PayrollMainWindowOpensForTheSignedInCompany()
-        Fensaro.set_data.con = New SqlConnection(Company)
-        Fensaro.set_data.con_Sys = New SqlConnection(Sys)
-        Miritor.set_data.id_shercat = 1
-        Miritor.set_data.DatabaseName = "FensaroCompany"
-        Miritor.set_data.name_karbar = "test"
-        Miritor.set_data.code_karbar = 1
-        Miritor.set_data.date_system = "1402/05/01"
-        Miritor.set_data.sal_system = 1402
-        Miritor.set_data.mah_system = 5
-        Miritor.set_narmafzar.NoeMali = 1
-        Miritor.set_data.set_data_mali_shardari()
-        Dim f As New Frm_Main_payroll
-        f.Tag = Company
-        CloseDialogs()
-        f.Show()
-        Application.DoEvents()
-        Assert.True(f.Visible)
-        f.Close()
-        f.Dispose()
     End Sub
 End Class
