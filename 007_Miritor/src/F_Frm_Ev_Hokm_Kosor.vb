@@ -275,7 +275,6 @@ Public Class F_Frm_Ev_Hokm_Kosor
 
         End Try
         DataGridView1.AutoGenerateColumns = False
-        DataGridView1.DataSource = dt
         DataGridView1.Columns(0).DataPropertyName = "name_dy"
         DataGridView1.Columns(1).DataPropertyName = "code_p"
         DataGridView1.Columns(2).DataPropertyName = "name_p"
@@ -287,10 +286,12 @@ Public Class F_Frm_Ev_Hokm_Kosor
         DataGridView1.Columns(8).DataPropertyName = "code_b"
         DataGridView1.Columns(9).DataPropertyName = "code_da"
         DataGridView1.Columns(10).DataPropertyName = "code_dy"
+        ' Mono binds a column only to the DataPropertyName it holds when the source is set.
+        DataGridView1.DataSource = dt
         If DataGridView1.Rows.Count > 0 Then
 
             For i = 0 To DataGridView1.Rows.Count - 1
-                Dim dt2 As DataTable = objDbfunctions.FunQry("SELECT top 1 shomare,date_sodor FROM p_Ev_Hokm_Kosor_moshakhasat where code_p='" & Trim(DataGridView1.Rows(i).Cells(0).Value.ToString()) & "'   and code_a='" & _
+                Dim dt2 As DataTable = objDbfunctions.FunQry("SELECT top 1 shomare,date_sodor FROM p_Ev_Hokm_Kosor_moshakhasat where code_p='" & Trim(DataGridView1.Rows(i).Cells(1).Value.ToString()) & "'   and code_a='" & _
                                                              set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & _
                                                              set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   order by shomare  DESC ", ClsFunction.DataType.DataTable)
                 If dt2.Rows.Count > 0 Then
@@ -503,12 +504,12 @@ Public Class F_Frm_Ev_Hokm_Kosor
 
 
         DataGridView2.AutoGenerateColumns = False
-        DataGridView2.DataSource = dt
         DataGridView2.Columns(0).DataPropertyName = "shomare"
         DataGridView2.Columns(1).DataPropertyName = "date_sodor"
         DataGridView2.Columns(2).DataPropertyName = "date_ejra"
         DataGridView2.Columns(5).DataPropertyName = "date_atbar"
         DataGridView2.Columns(6).DataPropertyName = "olaviat_hokm"
+        DataGridView2.DataSource = dt
 
         If DataGridView1.Rows.Count > 0 And DataGridView2.Rows.Count > 0 And DataGridView1.SelectedRows.Count = 1 Then
             For i = 0 To DataGridView2.Rows.Count - 1
@@ -601,12 +602,12 @@ Public Class F_Frm_Ev_Hokm_Kosor
 
         If DataGridView1.Rows.Count > 0 Then
             For i = 0 To DataGridView1.Rows.Count - 1
-                dt = objDbfunctions.FunQry("SELECT top 1 shomare,date_sodor FROM p_Ev_Hokm_Kosor_moshakhasat where code_p='" & Trim(DataGridView1.Rows(i).Cells(0).Value.ToString()) & "'    and code_a='" & _
+                dt = objDbfunctions.FunQry("SELECT top 1 shomare,date_sodor FROM p_Ev_Hokm_Kosor_moshakhasat where code_p='" & Trim(DataGridView1.Rows(i).Cells(1).Value.ToString()) & "'    and code_a='" & _
                                              set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & _
                                              set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  order by shomare  DESC ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
-                    DataGridView1.Rows(i).Cells(2).Value = Trim(dt.Rows(0)(0).ToString())
-                    DataGridView1.Rows(i).Cells(3).Value = Trim(dt.Rows(0)(1).ToString())
+                    DataGridView1.Rows(i).Cells(3).Value = Trim(dt.Rows(0)(0).ToString())
+                    DataGridView1.Rows(i).Cells(4).Value = Trim(dt.Rows(0)(1).ToString())
                 End If
 
             Next

@@ -86,23 +86,42 @@ Partial Public Class PayrollTests
     <Fact>
     Public Sub StaffRecordIsSavedUnderTheChosenCouncil()
         Dim code As String = CStr(New Random().Next(100000, 999999))
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
-                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
-                                                      Click(f, "NewToolStripButton")
-                                                      Field(Of Control)(f, "TextBox1").Text = code
-                                                      Field(Of Control)(f, "TextBox2").Text = "علی"
-                                                      Field(Of Control)(f, "TextBox3").Text = "رضایی"
-                                                      Field(Of Control)(f, "TextBox10").Text = "00" & code & "12"
-                                                      Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = 0
-                                                      Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
-                                                      Click(f, "SaveToolStripButton")
-                                                      f.Close()
-                                                  End Sub))
+        Payroll(Person(code, "علی", "رضایی"))
         Dim rows As DataTable = Query("select name_p,family_p,code_mali,code_a,code_sh,code_b,code_da from p_etlate_persnel where code_p=@p0 and code_dy=@p1", code, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal("رضایی", rows.Rows(0)("family_p").ToString().Trim())
         Assert.Equal("00" & code & "12", rows.Rows(0)("code_mali").ToString().Trim())
         Assert.Equal("0", rows.Rows(0)("code_da").ToString().Trim())
+    End Sub
+
+    ' Deduction decrees (حکم کسور و تعهدات): for the paid person, a new decree issued and in force
+    ' from today (a month whose pay is not yet calculated) is saved under their pay decree, and
+    ' its items window opens.
+    <Fact>
+    Public Sub DeductionDecreeIsSavedUnderThePayDecree()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim c As New Globalization.PersianCalendar()
+        Dim day As String = String.Format("{0}/{1:00}/{2:00}", c.GetYear(Date.Now), c.GetMonth(Date.Now), c.GetDayOfMonth(Date.Now))
+        Dim opened As Boolean = False
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "حکمکسوروتعهداتToolStripMenuItem")),
+                Window(Of F_Frm_Ev_Hokm_Kosor)(Sub(f)
+                                                   ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 1, paid.Code)
+                                                   Click(f, "ButtonX1")
+                                               End Sub),
+                Window(Of F_Frm_Ev_Hokm_Kosor_moshakhasat)(Sub(f)
+                                                               Field(Of Control)(f, "t3").Text = day
+                                                               Field(Of Control)(f, "t4").Text = day
+                                                               Click(f, "ToolStripButton4")
+                                                           End Sub),
+                Window(Of F_Frm_Ev_Hokm_Kosor_Kosor)(Sub(f)
+                                                         opened = True
+                                                         f.Close()
+                                                     End Sub),
+                Window(Of F_Frm_Ev_Hokm_Kosor)(Sub(f) f.Close()))
+        Dim rows As DataTable = Query("select k.shomare,k.date_ejra from p_Ev_Hokm_Kosor_moshakhasat k join p_Ev_Ahkam_Moshakhasat h on h.sh_hokm=k.sh_hokm and h.code_p=k.code_p and h.code_dy=k.code_dy where k.code_p=@p0 and k.code_dy=@p1", paid.Code, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(day, rows.Rows(0)("date_ejra").ToString().Trim())
+        Assert.True(opened)
     End Sub
 
     <Fact>
