@@ -1286,9 +1286,10 @@ GO
 -- The chart of accounts here is the uploaded Coding table (one row per account of every level).
 -- ---------------------------------------------------------------------------------------------
 
--- The villages of the report scope chosen in SelbeTo (CalriRoRADSys.dbo.dehyarientekab, session Id)
--- with the names of their province, county, district and rural district. A scope row names a
--- province, county, district, rural district or village: its Sabt* flags tell which codes it fixes.
+-- The villages of each report scope chosen in SelbeTo (session Id), once each, with the names of
+-- their province, county, district and rural district. The scope is the session's deepest chosen
+-- level (CalriRoRADSys.dbo.dehyarientekabMaxSath): a row there names a province, county, district,
+-- rural district or village, its Sabt* flags telling which codes it fixes.
 CREATE VIEW [dbo].[dehyariShow] AS
 SELECT d.*, e.Id, e.Sath, e.SabtOs, e.SabtSh, e.SabtBa, e.SabtDa, e.SabtDy,
        (SELECT TOP (1) o.name_a FROM CalriRoRADSys.dbo.Ostan AS o WHERE o.code_a = d.code_a) AS name_a,
@@ -1296,9 +1297,11 @@ SELECT d.*, e.Id, e.Sath, e.SabtOs, e.SabtSh, e.SabtBa, e.SabtDa, e.SabtDy,
        (SELECT TOP (1) b.name_b FROM CalriRoRADSys.dbo.bakhsh AS b WHERE b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b) AS name_b,
        (SELECT TOP (1) a.name_da FROM CalriRoRADSys.dbo.dahastan AS a WHERE a.code_a = d.code_a AND a.code_sh = d.code_sh AND a.code_b = d.code_b
             AND a.code_da = d.code_da) AS name_da
-FROM dbo.dehyari AS d INNER JOIN CalriRoRADSys.dbo.dehyarientekab AS e ON e.code_a = d.code_a
-     AND (e.SabtSh = 0 OR e.code_sh = d.code_sh) AND (e.SabtBa = 0 OR e.code_b = d.code_b)
-     AND (e.SabtDa = 0 OR e.code_da = d.code_da) AND (e.SabtDy = 0 OR e.code_dy = d.code_dy)
+FROM dbo.dehyari AS d
+     CROSS JOIN (SELECT DISTINCT Id, Sath, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy FROM CalriRoRADSys.dbo.dehyarientekabMaxSath) AS e
+WHERE EXISTS (SELECT 1 FROM CalriRoRADSys.dbo.dehyarientekabMaxSath AS m WHERE m.Id = e.Id AND m.code_a = d.code_a
+     AND (m.SabtSh = 0 OR m.code_sh = d.code_sh) AND (m.SabtBa = 0 OR m.code_b = d.code_b)
+     AND (m.SabtDa = 0 OR m.code_da = d.code_da) AND (m.SabtDy = 0 OR m.code_dy = d.code_dy))
 GO
 
 -- Every account of Coding with the codes and names of the levels above it (SelbeTo's account
@@ -1331,8 +1334,9 @@ GO
 CREATE VIEW [dbo].[Codeing_t2] AS SELECT c.*, c.Name AS name_t2, c.CodeH AS code_h_t2 FROM dbo.Coding AS c WHERE c.CodeT2 > 0
 GO
 
--- Voucher lines with their header (SelbeTo's consolidated reports), with the report scope
--- (dehyariShow.Id) each council's lines belong to: the reports filter on it (sanad.Id = IdDeh).
+-- Voucher lines with their header (SelbeTo's consolidated reports), once for each report scope
+-- (dehyariShow.Id) that holds their council: the voucher list and the statistics take their own
+-- session's (sanad.Id = IdDeh).
 CREATE VIEW [dbo].[sanad] AS
 SELECT s1.salmali, s1.code_s, s1.date_s, s1.sharh, d.Id, s1.noe, s1.taraz, s1.sabt_m, s1.sabt_g, s1.sum_bad, s1.sum_bas,
        s1.ekhtalaf, s1.code_sal, s2.code_mh, s2.code_h_m, s2.name_h_m, s2.sh_atf, s2.noe_atf, s2.shomare, s2.chek, s2.sh_fish, s2.r, s2.code_h, s2.code_g, s2.code_k, s2.code_m, s2.code_t,
@@ -1454,9 +1458,13 @@ SELECT b.*
 FROM dbo.[sanad] AS b
 GO
 
+-- The development-expense heads (group 7, code_k 3, from the moein level down) of the common chart
+-- (code_dy '00'), as serch_hasabHazine holds the current-expense ones: settlement form 11 lists
+-- those that no voucher reached.
 CREATE VIEW [dbo].[serch_hasabhazineomrani] AS
 SELECT b.*
 FROM dbo.[serch_hasab] AS b
+WHERE b.code_g = 7 AND b.code_k = 3 AND b.code_m > 0 AND b.code_dy = '00'
 GO
 
 CREATE VIEW [dbo].[serch_hasabHazine] AS  SELECT        Salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2, code_h, name_h, code_hk, name_k, code_hm, name_m, code_ht, name_t, code_h_t2, name_t2 FROM            dbo.serch_hasab WHERE        (code_g = '7') AND (code_k = 1 OR       code_k = 2) AND (code_t2 > 0) AND (code_dy = '00')

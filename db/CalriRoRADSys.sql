@@ -241,9 +241,13 @@ SELECT b.*
 FROM dbo.[dahastan] AS b
 GO
 
+-- The scope rows of each session (Id) at its deepest chosen level, the highest Sath it holds: the
+-- pickers list only the children of the chosen parents, so these rows alone name the session's
+-- councils (a single council row is the council that report type 3 opens).
 CREATE VIEW [dbo].[dehyarientekabMaxSath] AS
 SELECT b.*
 FROM dbo.[dehyarientekab] AS b
+WHERE b.Sath = (SELECT MAX(m.Sath) FROM dbo.[dehyarientekab] AS m WHERE m.Id = b.Id)
 GO
 
 CREATE VIEW [dbo].[shahrastanShow] AS
