@@ -8,7 +8,7 @@ Partial Public Class Frm_main
 
 
 
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         Frm_K_User.ShowDialog()
         ' Disposing the default instance makes the next use of Frm_K_User create a fresh form.
         Frm_K_User.Dispose()
@@ -18,11 +18,11 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem16.Click
         Me.Close()
     End Sub
 
-    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem15.Click
         Frm_darbare.ShowDialog()
     End Sub
     Private Sub گزارشاتتجمیعیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گزارشاتتجمیعیToolStripMenuItem.Click

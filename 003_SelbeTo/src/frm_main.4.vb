@@ -168,6 +168,7 @@ Partial Public Class Frm_main
             Dim str As String = "FullBakup_" & Trim(dt_shercat.Rows(0).Item(0).ToString) & "_" & Mid(date_sh, 1, 4) & "_" & Mid(date_sh, 6, 2) & "_" & Mid(date_sh, 9, 2) & "-" & info.Hour & "`" & m & "`" & s
 
             SaveFileDialog1.FileName = str
+            If SaveFileDialog1.ShowDialog() = DialogResult.OK Then Bakup()
 
         Catch ex As Exception
             ShowMessage(1, "شبکه به پایگاه داده دسترسی ندارد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -176,18 +177,18 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
 
         bak()
 
     End Sub
-    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
 
         Frm_Restore.ShowDialog()
 
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
 
         Frm_takheir_ramze_karbar.ShowDialog()
         ' Disposing the default instance means the next access creates a new form with fresh
@@ -237,6 +238,7 @@ Partial Public Class Frm_main
             Dim str As String = "DifferentialBakup_" & Trim(dt_shercat.Rows(0).Item(0).ToString) & "_" & Mid(date_sh, 1, 4) & "_" & Mid(date_sh, 6, 2) & "_" & Mid(date_sh, 9, 2) & "-" & info.Hour & "`" & m & "`" & s
 
             SaveFileDialog1.FileName = str
+            If SaveFileDialog1.ShowDialog() = DialogResult.OK Then BakupD()
 
         Catch ex As Exception
             ShowMessage(1, "شبکه به پایگاه داده دسترسی ندارد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -186,6 +186,7 @@ Public Class Frm_vorod
         Else
             Call takkarbar()
         End If
+        dRemoteDate = ClassGetDateServer.GetNetRemoteTOD(ServerName)
     End Sub
     Private Sub Lode()
         Call setCon()
@@ -235,7 +236,6 @@ Public Class Frm_vorod
     Private Sub Frm_vorod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         InputLanguage.CurrentInputLanguage = InputLanguage.FromCulture(New System.Globalization.CultureInfo("Fa"))
         Call Lode()
-        dRemoteDate = ClassGetDateServer.GetNetRemoteTOD(ServerName)
     End Sub
 
 
