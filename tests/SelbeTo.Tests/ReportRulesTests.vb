@@ -6,7 +6,6 @@ Public Class ReportRulesTests
 
     Public Sub New()
         fensaro.GridBinding.Install()
-        Jobs.Start("1402")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -20,7 +19,7 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub BalancesAskForAnAccountThenForValidDates()
-        Jobs.OneCouncilInScope()
+        Jobs.Councils(1402)
         Dim f = Jobs.ReportsWindow(4)
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
         Assert.Null(s.Report)
@@ -34,9 +33,10 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub VouchersOpenOnlyForExactlyOneCouncil()
-        Jobs.OneCouncilInScope()
-        Jobs.Exec(set_data.con_Sys, "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (@p0, @p1, '01', '02', '03', 't-dy2', 1, 1, 1, 1, 1, '5')", Jobs.ScopeId, Jobs.Codes(0))
+        Jobs.Councils(1402)
         Dim f = Jobs.ReportsWindow(3)
+        ' A county: its councils A and B, no single council.
+        Jobs.ChooseScope(f)
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
         Assert.Empty(s.Forms.OfType(Of Form_moro_asnad)())
         Assert.Contains(s.Messages, Function(m) m.Contains("لطفا فقط یک دهیاری انتخاب نمایید"))
@@ -44,7 +44,7 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub SettlementRefusesADateThatIsNoDate()
-        Jobs.OneCouncilInScope()
+        Jobs.Councils(1402)
         Dim f = Jobs.ReportsWindow(1)
         Jobs.Field(Of Control)(f, "t11").Text = "1402/02/40"
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
@@ -56,30 +56,32 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub OpeningTheReportsNumbersEachAccountByItsLevel()
-        Jobs.Account(1402, 1, 12, 0, 0, 0, "بانک")
-        Jobs.Account(1402, 1, 12, 3, 0, 0, "بانک ملی")
-        Jobs.Account(1402, 1, 12, 3, 4, 7, "شعبه")
+        Jobs.Councils(1402)
+        Jobs.Account(Jobs.A, 1402, 1, 12, 0, 0, 0, "بانک")
+        Jobs.Account(Jobs.A, 1402, 1, 12, 3, 0, 0, "بانک ملی")
+        Jobs.Account(Jobs.A, 1402, 1, 12, 3, 4, 7, "شعبه")
         Jobs.ReportsWindow(4)
-        Dim codes = Jobs.Query(set_data.con, "select CodeH from Coding where CodeA = @p0 order by CodeM, codet1", Jobs.Codes(0))
+        Dim codes = Jobs.Query(Jobs.Db("CalriRoRAD"), "select CodeH from Coding where CodeA = '91' order by CodeM, codet1")
         Assert.Equal({"112", "112003", "112003004007"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString().Trim()).ToArray())
     End Sub
 
     <Fact>
     Public Sub AUserOfOneCountyCannotWidenTheScope()
-        Jobs.Council()
-        Jobs.Exec(Fensaro.set_data.con_Sys, "insert into UserD (id, code_a, code_sh, code_b, code_da, code_dy, Sath) values (9001, @p0, @p1, '0', '0', '0', '2')", Jobs.Codes(0), Jobs.Codes(1))
+        Jobs.Councils(1402)
+        Jobs.Exec(Jobs.Db("Fensaro_Sys"), "insert into UserD (id, code_a, code_sh, code_b, code_da, code_dy, Sath) values (@p0, '91', '05', '0', '0', '0', '2')", Jobs.User)
         Dim f = Jobs.ReportsWindow(4)
-        Assert.Equal("01", modPublic.IdSh)
+        Assert.Equal("05", modPublic.IdSh)
         Assert.False(Jobs.Field(Of Control)(f, "BtnHesabDeh").Enabled)
         Assert.False(Jobs.Field(Of Control)(f, "ButtonX1").Enabled)
         Assert.True(Jobs.Field(Of Control)(f, "ButtonX2").Enabled)
-        Dim row = Jobs.Query(set_data.con_Sys, "select code_sh, Sath from dehyarientekab where Id = @p0", CInt(modPublic.IdDeh)).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal({"01", "2"}, {row(0).ToString().Trim(), row(1).ToString()})
+        ' The scope is that county, its deepest level.
+        Dim row = Jobs.Query(Jobs.Db("CalriRoRADSys"), "select code_sh, Sath from dehyarientekabMaxSath where Id = @p0", CInt(modPublic.IdDeh)).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"05", "2"}, {row(0).ToString().Trim(), row(1).ToString()})
     End Sub
 
     <Fact>
     Public Sub TheBlankBudgetFormListsEveryLineOfTheYear()
-        Jobs.OneCouncilInScope()
+        Jobs.Councils(1402)
         Dim f = Jobs.ReportsWindow(0)
         Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 4
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
@@ -90,12 +92,13 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub TheTrialBalanceOfDraftsLeavesOutPostedVouchers()
-        Jobs.OneCouncilInScope()
-        Jobs.Account(1402, 1, 12, 0, 0, 0, "بانک")
-        Jobs.Voucher(1402, 1, "1402/02/10", 1, 12, 0, 0, 0, 500, 0)
-        Jobs.Voucher(1402, 2, "1402/03/01", 1, 12, 0, 0, 0, 0, 120)
-        Jobs.Exec(set_data.con, "update sanad1 set sabt_m = 0 where code_s = 2 and code_dy = @p0", Jobs.Codes(4))
+        Jobs.Councils(1402)
+        Jobs.Account(Jobs.A, 1402, 1, 12, 0, 0, 0, "بانک")
+        Jobs.Voucher(Jobs.A, 1402, 1, "1402/02/10", 1, 12, 0, 0, 0, 500, 0)
+        Jobs.Voucher(Jobs.A, 1402, 2, "1402/03/01", 1, 12, 0, 0, 0, 0, 120)
+        Jobs.Exec(Jobs.Db("CalriRoRAD"), "update sanad1 set sabt_m = 0 where code_s = 2 and code_dy = 't-A'")
         Dim f = Jobs.ReportsWindow(2)
+        Jobs.ChooseScope(f)
         Jobs.Field(Of ComboBox)(f, "cT2").SelectedIndex = 1
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
         Dim kol = s.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("noe").ToString() = "4" AndAlso CInt(r("code_k")) = 12)
@@ -104,31 +107,35 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub StatisticsInThousandsScaleTheBudget()
-        Jobs.OneCouncilInScope()
-        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 1500, 2000, 60)
+        Jobs.Councils(1402)
+        Jobs.RevenueBudget(Jobs.A, 1402, 6, 1, 1, 1, 1, 1500, 2000, 60)
         Dim f = Jobs.ReportsWindow(5)
+        Jobs.ChooseScope(f)
         f.code_ga = 6 : f.code_ka = 1
         Jobs.Field(Of Control)(f, "TextboxX_chekadAll3").Text = "601"
         Jobs.Field(Of ComboBox)(f, "c4").SelectedIndex = 1
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
-        Assert.Equal(2000000D, CDec(s.Tables.Single().Rows(0)("bodje")))
+        Assert.Equal(2000000D, CDec(s.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("code_dy").ToString() = "t-A")("bodje")))
     End Sub
 
     <Fact>
     Public Sub BeforeYear1402TheBudgetSummaryIsBuiltFromTheApprovedShares()
-        Jobs.Start("1401")
-        Jobs.OneCouncilInScope()
-        Jobs.Account(1401, 6, 1, 1, 0, 0, "عوارض")
-        Jobs.Account(1401, 6, 1, 1, 1, 1, "عوارض ساختمانی")
-        Jobs.RevenueBudget(1401, 6, 1, 1, 1, 1, 50000, 50000, 60)
+        Jobs.Councils(1401)
+        For Each c As String() In {Jobs.A, Jobs.B}
+            Jobs.Account(c, 1401, 6, 1, 1, 0, 0, "عوارض")
+            Jobs.Account(c, 1401, 6, 1, 1, 1, 1, "عوارض ساختمانی")
+        Next
+        Jobs.RevenueBudget(Jobs.A, 1401, 6, 1, 1, 1, 1, 50000, 50000, 60)
+        Jobs.RevenueBudget(Jobs.B, 1401, 6, 1, 1, 1, 1, 30000, 30000, 40)
         Dim f = Jobs.ReportsWindow(0)
+        Jobs.ChooseScope(f)
         Jobs.Field(Of ComboBox)(f, "c2").SelectedIndex = 7
         Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 1
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
         Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
         Assert.IsType(Of bodje_p_8)(s.Report)
         Dim first = s.Tables.Single(Function(t) t.TableName = "tafrig").Rows(0)
-        Assert.Equal({"عوارض", "50000", "30000", "20000"}, {"name_daramad", "jam_d", "sahm_jar", "sahm_omrani"}.Select(Function(c) first(c).ToString()).ToArray())
+        Assert.Equal({"عوارض", "80000", "42000", "38000"}, {"name_daramad", "jam_d", "sahm_jar", "sahm_omrani"}.Select(Function(c) first(c).ToString()).ToArray())
         ' Other forms of those years have no layout in the suite: the window says so.
         Jobs.Field(Of ComboBox)(f, "c2").SelectedIndex = 0
         s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
@@ -138,29 +145,35 @@ Public Class ReportRulesTests
 
     <Fact>
     Public Sub PerformanceAlsoComesAsYearTotalsAndAsMonthlyFigures()
-        Jobs.OneCouncilInScope()
-        Jobs.Account(1402, 6, 1, 1, 1, 1, "درآمد آزمون", "00")
-        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 700)
+        Jobs.Councils(1402)
+        Jobs.Account(Jobs.Common, 1402, 6, 1, 1, 1, 1, "درآمد آزمون")
+        Jobs.Voucher(Jobs.A, 1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 700)
         Dim f = Jobs.ReportsWindow(6)
+        Jobs.ChooseScope(f)
         Dim totals = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton3"))
         Dim monthly = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton1"))
         Assert.IsType(Of amalkard)(totals.Report)
-        Assert.Equal({"بخش آزمون", "دهیاری آزمون", "700"}, totals.Tables.Single().Rows(0).ItemArray.Skip(1).Take(3).Select(Function(v) v.ToString()).ToArray())
+        Assert.Equal({"بخش 05", "دهیاری t-A", "700"}, totals.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r(2).ToString() = "دهیاری t-A").ItemArray.Skip(1).Take(3).Select(Function(v) v.ToString()).ToArray())
         Assert.IsType(Of amalkardmahRp2)(monthly.Report)
-        Dim second = monthly.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("code_dy").ToString() = "t-dy" AndAlso r("Mah").ToString() = "2")
+        Dim second = monthly.Tables.Single().Rows.Cast(Of DataRow)().Single(Function(r) r("code_dy").ToString() = "t-A" AndAlso r("Mah").ToString() = "2")
         Assert.Equal(700.0, CDbl(second("daramad")))
     End Sub
 
     <Fact>
     Public Sub TheSettlementFormsProcedureSetsRealisedRevenueBesideTheBudget()
-        Jobs.OneCouncilInScope()
-        Jobs.Account(1402, 6, 1, 1, 1, 1, "عوارض ساختمانی")
-        Jobs.RevenueBudget(1402, 6, 1, 1, 1, 1, 50000, 60000, 60)
-        Jobs.Voucher(1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 10000)
-        Jobs.Voucher(1402, 2, "1402/08/10", 6, 1, 1, 1, 1, 0, 5000)
+        Jobs.Councils(1402)
+        For Each c As String() In {Jobs.A, Jobs.B}
+            Jobs.Account(c, 1402, 6, 1, 1, 1, 1, "عوارض ساختمانی")
+        Next
+        Jobs.RevenueBudget(Jobs.A, 1402, 6, 1, 1, 1, 1, 50000, 60000, 60)
+        Jobs.RevenueBudget(Jobs.B, 1402, 6, 1, 1, 1, 1, 20000, 30000, 60)
+        Jobs.Voucher(Jobs.A, 1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 10000)
+        Jobs.Voucher(Jobs.A, 1402, 2, "1402/08/10", 6, 1, 1, 1, 1, 0, 5000)
+        Jobs.Voucher(Jobs.B, 1402, 1, "1402/02/10", 6, 1, 1, 1, 1, 0, 4000)
         ' Opening the window writes the procedure; form 9 reads it with the date and scope it is given.
-        Jobs.ReportsWindow(1)
-        Dim cmd As New Data.SqlClient.SqlCommand("tafrig_bodje_9", set_data.con) With {.CommandType = CommandType.StoredProcedure}
+        Dim f = Jobs.ReportsWindow(1)
+        Jobs.ChooseScope(f)
+        Dim cmd As New Data.SqlClient.SqlCommand("tafrig_bodje_9", Jobs.Db("CalriRoRAD")) With {.CommandType = CommandType.StoredProcedure}
         cmd.Parameters.AddWithValue("@sal", 1402)
         cmd.Parameters.AddWithValue("@date", "1402/06/31")
         cmd.Parameters.AddWithValue("@Id", ClsFunction.SetChapDehSp())
@@ -168,7 +181,7 @@ Public Class ReportRulesTests
         Using da As New Data.SqlClient.SqlDataAdapter(cmd)
             da.Fill(t)
         End Using
-        Dim row = t.Rows.Cast(Of DataRow)().Single()
-        Assert.Equal({10D, 50D, 60D}, {CDec(row("jam_vosoli")), CDec(row("mab_boje_m")), CDec(row("mab_boje_motamem"))})
+        ' One row a council: its revenue to the date and its budget (thousands).
+        Assert.Equal({"10 50 60", "4 20 30"}, t.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", {"jam_vosoli", "mab_boje_m", "mab_boje_motamem"}.Select(Function(c) CDec(r(c)).ToString("0")))).OrderBy(Function(x) x).ToArray())
     End Sub
 End Class
