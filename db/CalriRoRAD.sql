@@ -1382,8 +1382,7 @@ FROM dbo.budje_pishnahadi_hazinejari_show
 GO
 
 -- Voucher totals per account up to @date (Shamsi yyyy/mm/dd), read by tafrig_bodje_9/10/11 joined on
--- salmali, the account codes and the organisation codes. @Id is the caller's report scope; the
--- company database holds one organisation, so it does not narrow anything here.
+-- salmali, the account codes and the organisation codes, of the villages in report scope @Id.
 CREATE FUNCTION [dbo].[sanad_jam] (@date char(10), @Id int) RETURNS table AS RETURN (
 SELECT sanad2.salmali, sanad2.code_g, sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_t2,
        SUM(sanad2.mab_bad) AS mab_bad, SUM(sanad2.mab_bas) AS mab_bas,
