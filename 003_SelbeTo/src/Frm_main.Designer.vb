@@ -1287,6 +1287,7 @@ Partial Class Frm_main
         '
         'ToolStripMenuItem15
         '
+        Me.ToolStripMenuItem15.Enabled = False
         Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
         Me.ToolStripMenuItem15.Size = New System.Drawing.Size(114, 22)
         Me.ToolStripMenuItem15.Text = "در باره ما"

@@ -260,14 +260,6 @@ Public Class JobsTests
     End Sub
 
     <Fact>
-    Public Sub TheAboutItemOpensTheAboutWindow()
-        Jobs.Councils(1402)
-        Dim fr = Jobs.MainWindow()
-        Dim s = Jobs.Run(Sub() Jobs.Field(Of ToolStripMenuItem)(fr, "ToolStripMenuItem15").PerformClick())
-        Assert.Single(s.Forms.OfType(Of Fensaro.Frm_darbare)())
-    End Sub
-
-    <Fact>
     Public Sub SeedingGivesACouncilWithoutAccountsTheTemplatesChart()
         Jobs.Councils(1402)
         Dim rad = Jobs.Db("CalriRoRAD")
