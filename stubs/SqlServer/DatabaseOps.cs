@@ -1,6 +1,8 @@
 // Stands in for SQL Server's database-file operations (CREATE DATABASE [FOR ATTACH], sp_attach_db,
-// ALTER DATABASE MODIFY NAME, DROP DATABASE, BACKUP and RESTORE as file copies) and for its bulk
-// load (INSERT BULK followed by the bulk-load token stream that SqlBulkCopy sends).
+// ALTER DATABASE MODIFY NAME, DROP DATABASE, BACKUP and RESTORE as file copies, kept as backup sets
+// in a backup file) and for its bulk load (INSERT BULK followed by the bulk-load token stream that
+// SqlBulkCopy sends).
+using System.Text;
 using Microsoft.Data.Sqlite;
 using Microsoft.SqlServer.TransactSql.ScriptDom;
 
@@ -21,23 +23,92 @@ public sealed partial class Engine
         }
     }
 
+    // A backup file is a media set of backup sets, as on SQL Server: BACKUP appends a set to an
+    // existing file (WITH INIT or FORMAT starts it anew) and RESTORE takes the set FILE = n names,
+    // the first without it. The file is Media, then per set its database, type (1 full, 5
+    // differential), finish time, length and the SQLite copy of the database. A plain SQLite file
+    // (an .mdf the code attaches, or a backup from before) is one set.
+    static readonly byte[] Media = Encoding.ASCII.GetBytes("SQL Server stand-in backup media\n");
+    sealed record BackupSet(int Position, string Db, int Type, DateTime Finish, long Offset, long Length);
+
+    static List<BackupSet> ReadMedia(string path, string raw)
+    {
+        var sets = new List<BackupSet>();
+        try
+        {
+            using var f = File.OpenRead(path);
+            var head = new byte[Media.Length];
+            if (f.Read(head, 0, head.Length) == head.Length && head.AsSpan().SequenceEqual(Media))
+            {
+                using var r = new BinaryReader(f, Encoding.UTF8, true);
+                while (f.Position < f.Length)
+                {
+                    var db = r.ReadString(); int type = r.ReadByte(); var finish = new DateTime(r.ReadInt64()); long len = r.ReadInt64();
+                    if (f.Position + len > f.Length) throw new EndOfStreamException();
+                    sets.Add(new BackupSet(sets.Count + 1, db, type, finish, f.Position, len));
+                    f.Seek(len, SeekOrigin.Current);
+                }
+                return sets;
+            }
+        }
+        catch (IOException) { sets = null; }
+        if (sets == null || !Server.IsSqliteFile(path)) throw new SqlError(3241, 16, $"The media family on device '{raw}' is incorrectly formed. SQL Server cannot process this media family.");
+        sets.Add(new BackupSet(1, Path.GetFileNameWithoutExtension(path), 1, File.GetLastWriteTime(path), 0, new FileInfo(path).Length));
+        return sets;
+    }
+
+    static void WriteSet(BinaryWriter w, string db, int type, DateTime finish, string from, long offset, long length)
+    {
+        w.Write(db); w.Write((byte)type); w.Write(finish.Ticks); w.Write(length); w.Flush();
+        using var src = File.OpenRead(from);
+        src.Seek(offset, SeekOrigin.Begin);
+        CopyBytes(src, w.BaseStream, length);
+    }
+
+    static void CopyBytes(Stream src, Stream dst, long length)
+    {
+        var buf = new byte[81920];
+        for (long left = length; left > 0;)
+        {
+            int n = src.Read(buf, 0, (int)Math.Min(buf.Length, left));
+            if (n <= 0) throw new EndOfStreamException();
+            dst.Write(buf, 0, n); left -= n;
+        }
+    }
+
     void Backup(BackupDatabaseStatement bk)
     {
         var db = bk.DatabaseName.Value ?? SqlType.ToText(Eval(bk.DatabaseName.ValueExpression, SqlType.NVarCharMax));
         var canon = Srv.CanonicalName(db) ?? throw new SqlError(911, 16, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
+        bool init = bk.Options.Any(o => o.OptionKind is BackupOptionKind.Init or BackupOptionKind.Format);
+        int type = bk.Options.Any(o => o.OptionKind == BackupOptionKind.Differential) ? 5 : 1;
+        int position = 1;
         foreach (var dev in bk.Devices)
         {
             var raw = dev.PhysicalDevice != null ? PathValue(dev.PhysicalDevice) : dev.LogicalDevice?.Value;
             var path = Srv.MapPath(raw);
             if (!Directory.Exists(Path.GetDirectoryName(path)))
                 throw new SqlError(3201, 16, $"Cannot open backup device '{raw}'. Operating system error 3(The system cannot find the path specified.).");
-            var tmp = path + ".tmp";
+            var sets = !init && File.Exists(path) && new FileInfo(path).Length > 0 ? ReadMedia(path, raw) : new List<BackupSet>();
+            position = sets.Count + 1;
+            var tmp = path + ".tmp"; var media = path + ".media";
             if (File.Exists(tmp)) File.Delete(tmp);
             Srv.CopyDatabase(Srv.FileOf(canon), tmp);
-            File.Move(tmp, path, true);
+            try
+            {
+                using (var o = File.Create(media))
+                using (var w = new BinaryWriter(o, Encoding.UTF8))
+                {
+                    o.Write(Media);
+                    foreach (var s in sets) WriteSet(w, s.Db, s.Type, s.Finish, path, s.Offset, s.Length);
+                    WriteSet(w, canon, type, DateTime.Now, tmp, 0, new FileInfo(tmp).Length);
+                }
+                File.Move(media, path, true);
+            }
+            finally { File.Delete(tmp); if (File.Exists(media)) File.Delete(media); }
         }
         long pages = new FileInfo(Srv.FileOf(canon)).Length / 8192 + 1;
-        W.Message(false, 4035, 1, 0, $"Processed {pages} pages for database '{canon}', file '{canon}' on file 1.");
+        W.Message(false, 4035, 1, 0, $"Processed {pages} pages for database '{canon}', file '{canon}' on file {position}.");
         W.Message(false, 3014, 1, 0, $"BACKUP DATABASE successfully processed {pages} pages.");
         Done(0, 0, false);
     }
@@ -48,21 +119,26 @@ public sealed partial class Engine
         var path = Srv.MapPath(raw);
         if (path == null || !File.Exists(path))
             throw new SqlError(3201, 16, $"Cannot open backup device '{raw}'. Operating system error 2(The system cannot find the file specified.).");
-        if (!Server.IsSqliteFile(path)) throw new SqlError(3241, 16, $"The media family on device '{raw}' is incorrectly formed. SQL Server cannot process this media family.");
-        if (rs.Kind == RestoreStatementKind.FileListOnly)
-        {
-            var name = Path.GetFileNameWithoutExtension(path);
-            var cols = new List<Column> { new("LogicalName", new SqlType("nvarchar", 128)), new("PhysicalName", new SqlType("nvarchar", 260)), new("Type", new SqlType("char", 1)), new("FileGroupName", new SqlType("nvarchar", 128)), new("Size", new SqlType("numeric", 0, 20, 0)), new("MaxSize", new SqlType("numeric", 0, 20, 0)), new("FileId", SqlType.BigInt) };
-            SendQuery($"SELECT {Lit(name)}, {Lit(path)}, 'D', 'PRIMARY', {new FileInfo(path).Length}, 35184372080640, 1 UNION ALL SELECT {Lit(name + "_log")}, {Lit(path + ".ldf")}, 'L', NULL, 0, 2199023255552, 2", cols);
-            return;
-        }
-        if (rs.Kind is RestoreStatementKind.HeaderOnly or RestoreStatementKind.LabelOnly or RestoreStatementKind.VerifyOnly)
+        var sets = ReadMedia(path, raw);
+        int file = 1;
+        foreach (var o in rs.Options)
+            if (o is ScalarExpressionRestoreOption { OptionKind: RestoreOptionKind.File } fo) file = (int)SqlType.ToLong(Eval(fo.Value, SqlType.Int));
+        var set = sets.FirstOrDefault(s => s.Position == file);
+        if (rs.Kind == RestoreStatementKind.HeaderOnly || rs.Kind == RestoreStatementKind.LabelOnly)
         {
             var cols = new List<Column> { new("BackupName", new SqlType("nvarchar", 128)), new("DatabaseName", new SqlType("nvarchar", 128)), new("BackupType", new SqlType("smallint")), new("Position", new SqlType("smallint")), new("BackupFinishDate", SqlType.DateTime) };
-            if (rs.Kind == RestoreStatementKind.VerifyOnly) { W.Message(false, 3262, 1, 0, "The backup set on file 1 is valid."); Done(0, 0, false); return; }
-            SendQuery($"SELECT NULL, {Lit(Path.GetFileNameWithoutExtension(path))}, 1, 1, {Lit(File.GetLastWriteTime(path).ToString(SqlType.DateFmt))}", cols);
+            SendQuery(string.Join(" UNION ALL ", sets.Select(s => $"SELECT NULL, {Lit(s.Db)}, {s.Type}, {s.Position}, {Lit(s.Finish.ToString(SqlType.DateFmt, Inv))}")), cols);
             return;
         }
+        if (set == null) throw new SqlError(4038, 16, $"Cannot find file ID {file} on device '{raw}'.");
+        if (rs.Kind == RestoreStatementKind.FileListOnly)
+        {
+            var cols = new List<Column> { new("LogicalName", new SqlType("nvarchar", 128)), new("PhysicalName", new SqlType("nvarchar", 260)), new("Type", new SqlType("char", 1)), new("FileGroupName", new SqlType("nvarchar", 128)), new("Size", new SqlType("numeric", 0, 20, 0)), new("MaxSize", new SqlType("numeric", 0, 20, 0)), new("FileId", SqlType.BigInt) };
+            var phys = Srv.FileOf(set.Db) ?? Path.Combine(Srv.DataDir, set.Db + ".mdf");
+            SendQuery($"SELECT {Lit(set.Db)}, {Lit(phys)}, 'D', 'PRIMARY', {set.Length}, 35184372080640, 1 UNION ALL SELECT {Lit(set.Db + "_log")}, {Lit(Path.ChangeExtension(phys, null) + "_log.ldf")}, 'L', NULL, 0, 2199023255552, 2", cols);
+            return;
+        }
+        if (rs.Kind == RestoreStatementKind.VerifyOnly) { W.Message(false, 3262, 1, 0, $"The backup set on file {file} is valid."); Done(0, 0, false); return; }
         if (rs.Kind != RestoreStatementKind.Database) { Done(0, 0, false); return; }
         var db = rs.DatabaseName.Value ?? SqlType.ToText(Eval(rs.DatabaseName.ValueExpression, SqlType.NVarCharMax));
         var canon = Srv.CanonicalName(db);
@@ -82,11 +158,23 @@ public sealed partial class Engine
         }
         if (canon.Equals(Db, StringComparison.OrdinalIgnoreCase) && TranCount > 0)
             throw new SqlError(3102, 16, $"RESTORE cannot process database '{canon}' because it is in use by this session.");
-        Srv.CopyDatabase(path, target);
+        if (set.Offset == 0) Srv.CopyDatabase(path, target);
+        else
+        {
+            // the set's copy of the database, taken out of the media into a file of its own
+            var tmp = Path.Combine(Srv.DataDir, "__restore_" + Guid.NewGuid().ToString("N") + ".mdf");
+            try
+            {
+                using (var o = File.Create(tmp))
+                using (var src = File.OpenRead(path)) { src.Seek(set.Offset, SeekOrigin.Begin); CopyBytes(src, o, set.Length); }
+                Srv.CopyDatabase(tmp, target);
+            }
+            finally { foreach (var f in new[] { tmp, tmp + "-wal", tmp + "-shm" }) if (File.Exists(f)) File.Delete(f); }
+        }
         if (Srv.CanonicalName(canon) == null) Srv.Register(canon, target);
         Bump();
-        long pages = new FileInfo(path).Length / 8192 + 1;
-        W.Message(false, 4035, 1, 0, $"Processed {pages} pages for database '{canon}', file '{canon}' on file 1.");
+        long pages = set.Length / 8192 + 1;
+        W.Message(false, 4035, 1, 0, $"Processed {pages} pages for database '{canon}', file '{canon}' on file {file}.");
         W.Message(false, 3014, 1, 0, $"RESTORE DATABASE successfully processed {pages} pages.");
         Done(0, 0, false);
     }

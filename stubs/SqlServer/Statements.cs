@@ -1,6 +1,6 @@
-// Stands in for SQL Server's statement execution: DML, DDL, variables and flow control, stored
-// procedures, transactions, and the database-file statements (CREATE/DROP/ALTER DATABASE, BACKUP,
-// RESTORE, sp_attach_db), run on SQLite.
+// Stands in for SQL Server's statement execution: DML (through views too), DDL, variables and flow
+// control, stored procedures, transactions, and the database-file statements (CREATE/DROP/ALTER
+// DATABASE, BACKUP, RESTORE, sp_attach_db), run on SQLite.
 using System.Globalization;
 using System.Text;
 using System.Text.RegularExpressions;
@@ -74,13 +74,15 @@ public sealed partial class Engine
     SqliteCommand Cmd(string sql)
     {
         var c = Conn.CreateCommand();
-        if (ctes.Count > 0) sql = "WITH " + string.Join(", ", ctes.Select(x => $"{Q(x.name)} AS ({x.sql})")) + " " + sql;
+        sql = With() + sql;
         c.CommandText = sql;
         foreach (var v in UsedVars)
             if (Vars.TryGetValue(v, out var var)) c.Parameters.AddWithValue(ParamName(v), var.Value ?? DBNull.Value);
         if (Srv.Verbose) Console.Error.WriteLine("  sqlite> " + sql);
         return c;
     }
+
+    string With() => ctes.Count > 0 ? "WITH " + string.Join(", ", ctes.Select(x => $"{Q(x.name)} AS ({x.sql})")) + " " : "";
 
     int NonQuery(string sql)
     {
@@ -405,15 +407,18 @@ public sealed partial class Engine
 
     void Insert(InsertSpecification spec)
     {
-        var t = TargetTable(spec.Target, out _);
+        // INSERT into a view: into the one base table its columns come from
+        var vt = ViewTargetOf(spec.Target, out _, out var vo) ? ViewOf(vo, spec.Columns.Count > 0 ? spec.Columns.Select(c => c.MultiPartIdentifier.Identifiers.Last().Value).ToList() : null, false) : null;
+        var t = vt?.Table ?? TargetTable(spec.Target, out _);
         var target = $"{t.Schema}.{Q(t.Name)}";
         List<ColDef> cols;
         if (spec.Columns.Count > 0)
             cols = spec.Columns.Select(c =>
             {
                 var n = c.MultiPartIdentifier.Identifiers.Last().Value;
-                return t.Col(n) ?? throw new SqlError(207, 16, $"Invalid column name '{n}'.");
+                return t.Col(vt != null && vt.BaseCol.TryGetValue(n, out var b) ? b : n) ?? throw new SqlError(207, 16, $"Invalid column name '{n}'.");
             }).ToList();
+        else if (vt != null) cols = vt.Cols.Select(c => t.Col(vt.BaseCol[c.Name])).ToList();
         else cols = t.Cols.Where(c => !c.Name.Equals(t.IdentityCol, StringComparison.OrdinalIgnoreCase)).ToList();
         var colList = "(" + string.Join(", ", cols.Select(c => Q(c.Name))) + ")";
         string sql;
@@ -444,16 +449,7 @@ public sealed partial class Engine
                 {
                     var q = TQuery(sis.Select, null, out var scols);
                     if (scols.Count != cols.Count) throw new SqlError(120, 15, "The select list for the INSERT statement contains " + (scols.Count < cols.Count ? "fewer" : "more") + " items than the insert list. The number of SELECT values must match the number of INSERT columns.");
-                    bool need = false; var conv = new List<string>();
-                    for (int i = 0; i < cols.Count; i++)
-                    {
-                        var refSql = $"__s.{Q(ColAlias(scols[i], i))}";
-                        var c = ColumnValue(null, refSql, scols[i].Type, cols[i].Type);
-                        if (c != refSql) need = true;
-                        conv.Add(c);
-                    }
-                    var names = scols.Select((c, i) => ColAlias(c, i).ToLowerInvariant()).ToList();
-                    if (need && names.Distinct().Count() == names.Count) q = $"SELECT {string.Join(", ", conv)} FROM ({q}) AS __s";
+                    q = Recast(q, scols, (i, r) => ColumnValue(null, r, scols[i].Type, cols[i].Type));
                     sql = $"INSERT INTO {target} {colList} {q}";
                     break;
                 }
@@ -494,6 +490,7 @@ public sealed partial class Engine
 
     void Update(UpdateSpecification spec)
     {
+        if (ViewTargetOf(DmlTarget(spec.Target, spec.FromClause), out var vn, out var vo)) { UpdateView(spec, vn, vo); return; }
         var t = TargetTable(DmlTarget(spec.Target, spec.FromClause), out var alias);
         var target = $"{t.Schema}.{Q(t.Name)}";
         var sets = new List<(string col, string expr)>();
@@ -506,7 +503,7 @@ public sealed partial class Engine
                 sets.Add(SetClause(sc, t, scope, null));
             where = spec.WhereClause?.SearchCondition != null ? " WHERE " + TBool(spec.WhereClause.SearchCondition, scope) : "";
             if (spec.TopRowFilter != null) where = $" WHERE rowid IN (SELECT {Q(alias)}.rowid FROM {target} AS {Q(alias)}{where} LIMIT {TExpr(spec.TopRowFilter.Expression, scope, out _)})";
-            int n = UpdateFromSnapshot(target, Q(alias), sets, where);
+            int n = UpdateFromSnapshot(target, $"{Q(alias)}.rowid", $"{target} AS {Q(alias)}", sets, where);
             RowCount = n; Done(0xC5, n);
             return;
         }
@@ -514,24 +511,121 @@ public sealed partial class Engine
         var (fromSql, fscope, talias) = FromForDml(spec.FromClause, spec.WhereClause, t, alias);
         foreach (var sc in spec.SetClauses)
             sets.Add(SetClause(sc, t, fscope, $"FROM {fromSql} AND {Q(talias)}.rowid = \"__upd\".rowid LIMIT 1"));
-        int m = UpdateFromSnapshot(target, "\"__upd\"", sets, $" WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
+        int m = UpdateFromSnapshot(target, "\"__upd\".rowid", $"{target} AS \"__upd\"", sets, $" WHERE rowid IN (SELECT {Q(talias)}.rowid FROM {fromSql})");
         RowCount = m; Done(0xC5, m);
     }
 
     // SQL Server computes every new value from the table as it stood before the UPDATE; SQLite lets a
     // subquery on the same table see the rows the statement has already changed (a numbering such as
     // SET n = (SELECT count(*) ... WHERE x.date < t.date) then gives two rows one number). So the new
-    // values are computed first, into a temporary table, and then set.
-    int UpdateFromSnapshot(string target, string alias, List<(string col, string expr)> sets, string where)
+    // values are computed first, into a temporary table, and then set. (The views the statement names
+    // go in that table's query: a WITH may not stand before CREATE TABLE or DROP TABLE.)
+    int UpdateFromSnapshot(string target, string rid, string from, List<(string col, string expr)> sets, string where)
     {
         var tmp = Q("__upd_values");
-        NonQuery($"DROP TABLE IF EXISTS temp.{tmp}");
-        NonQuery($"CREATE TEMP TABLE {tmp} AS SELECT {alias}.rowid AS rid{string.Concat(sets.Select((x, i) => $", {x.expr} AS v{i}"))} FROM {target} AS {alias}{where}");
+        var with = With(); var saved = ctes; ctes = new();
         try
         {
+            NonQuery($"DROP TABLE IF EXISTS temp.{tmp}");
+            NonQuery($"CREATE TEMP TABLE {tmp} AS {with}SELECT {rid} AS rid{string.Concat(sets.Select((x, i) => $", {x.expr} AS v{i}"))} FROM {from}{where}");
             return NonQuery($"UPDATE {target} AS \"__t\" SET {string.Join(", ", sets.Select((x, i) => $"{x.col} = (SELECT v{i} FROM temp.{tmp} WHERE rid = \"__t\".rowid)"))} WHERE rowid IN (SELECT rid FROM temp.{tmp})");
         }
-        finally { NonQuery($"DROP TABLE IF EXISTS temp.{tmp}"); }
+        finally { NonQuery($"DROP TABLE IF EXISTS temp.{tmp}"); ctes = saved; }
+    }
+
+    // ------------------------------------------------------------ DML through a view
+    // UPDATE, DELETE and INSERT that name a view change the one base table of the view that the
+    // columns they set come from (DELETE: a view of one table), as SQL Server lets them; the view's
+    // rows carry that table's rowid (__rid), by which the rows to change are found.
+    sealed class ViewTarget { public TableInfo Table; public string Sql; public List<Column> Cols; public Dictionary<string, string> BaseCol = new(StringComparer.OrdinalIgnoreCase); }
+
+    bool ViewTargetOf(TableReference tr, out NamedTableReference nt, out ObjRef view)
+    {
+        nt = tr as NamedTableReference;
+        view = nt == null ? null : ResolveObject(nt.SchemaObject);
+        return view?.Kind == ObjKind.View;
+    }
+
+    /// <summary>The view as a target: its query with the base table's rowid, and which base column each
+    /// of its plain columns is. changed: the view columns the statement sets (null: all of them).</summary>
+    ViewTarget ViewOf(ObjRef view, List<string> changed, bool delete)
+    {
+        var v = FirstStatement<ViewStatementBody>(ParseDef(view.Definition));
+        if (v?.SelectStatement.QueryExpression is not QuerySpecification qs || qs.UniqueRowFilter == UniqueRowFilter.Distinct || qs.GroupByClause != null || qs.FromClause == null)
+            throw new SqlError(4403, 16, $"Cannot update the view or function '{view.Name}' because it contains aggregates, or a DISTINCT or GROUP BY clause, or PIVOT or UNPIVOT operator.");
+        var saved = ctxDb; ctxDb = view.Db;
+        try
+        {
+            var tables = new List<(string name, TableInfo t)>();
+            void Walk(TableReference tr)
+            {
+                switch (tr)
+                {
+                    case NamedTableReference n: var o = ResolveObject(n.SchemaObject); tables.Add((n.Alias?.Value ?? o.Table?.Name, o.Table)); break;
+                    case JoinTableReference j: Walk(j.FirstTableReference); Walk(j.SecondTableReference); break;
+                    case JoinParenthesisTableReference jp: Walk(jp.Join); break;
+                    default: tables.Add((null, null)); break;
+                }
+            }
+            foreach (var tr in qs.FromClause.TableReferences) Walk(tr);
+            // each view column that is a plain column of a base table: (its table, its column)
+            var plain = new List<(string name, int table, string col)>();
+            foreach (var el in qs.SelectElements)
+            {
+                if (el is SelectStarExpression star)
+                {
+                    var q = star.Qualifier?.Identifiers.Last().Value;
+                    for (int i = 0; i < tables.Count; i++)
+                        if (tables[i].t != null && (q == null || q.Equals(tables[i].name, StringComparison.OrdinalIgnoreCase)))
+                            plain.AddRange(tables[i].t.Cols.Select(c => (c.Name, i, c.Name)));
+                }
+                else if (el is SelectScalarExpression se)
+                {
+                    var ids = (Unparen(se.Expression) as ColumnReferenceExpression)?.MultiPartIdentifier?.Identifiers;
+                    var name = se.ColumnName?.Value ?? ids?.Last().Value ?? "";
+                    int ti = ids == null ? -1 : tables.FindIndex(x => x.t != null && (ids.Count >= 2 ? ids[^2].Value.Equals(x.name, StringComparison.OrdinalIgnoreCase) : x.t.Col(ids[^1].Value) != null));
+                    plain.Add((name, ti, ti < 0 ? null : tables[ti].t.Col(ids[^1].Value)?.Name));
+                }
+            }
+            if (v.Columns?.Count > 0) plain = plain.Select((p, i) => (i < v.Columns.Count ? v.Columns[i].Value : p.name, p.table, p.col)).ToList();
+            var missing = changed?.FirstOrDefault(n => !plain.Any(p => p.name.Equals(n, StringComparison.OrdinalIgnoreCase)));
+            if (missing != null) throw new SqlError(207, 16, $"Invalid column name '{missing}'.");
+            var used = changed == null ? plain : changed.Select(n => plain.First(p => p.name.Equals(n, StringComparison.OrdinalIgnoreCase))).ToList();
+            if (!delete && used.Any(p => p.col == null))
+                throw new SqlError(4406, 16, $"Update or insert of view or function '{view.Name}' failed because it contains a derived or constant field.");
+            var ix = used.Select(p => p.table).Distinct().ToList();
+            if (delete ? tables.Count != 1 || tables[0].t == null : ix.Count != 1)
+                throw new SqlError(4405, 16, $"View or function '{view.Name}' is not updatable because the modification affects multiple base tables.");
+            int bt = delete ? 0 : ix[0];
+            var vt = new ViewTarget { Table = tables[bt].t };
+            foreach (var p in plain) if (p.table == bt && p.col != null) vt.BaseCol[p.name] = p.col;
+            var sql = TQuery(qs, null, out var cols);
+            sql = $"SELECT {Q(tables[bt].name)}.rowid AS \"__rid\", " + sql.Substring("SELECT ".Length);
+            if (v.Columns?.Count > 0)
+            {
+                sql = "SELECT __v.\"__rid\" AS \"__rid\", " + string.Join(", ", cols.Select((c, i) => $"__v.{Q(ColAlias(c, i))} AS {Q(v.Columns[i].Value)}")) + $" FROM ({sql}) AS __v";
+                cols = cols.Select((c, i) => new Column(v.Columns[i].Value, c.Type, c.Nullable)).ToList();
+            }
+            vt.Sql = sql; vt.Cols = cols;
+            return vt;
+        }
+        finally { ctxDb = saved; }
+    }
+
+    void UpdateView(UpdateSpecification spec, NamedTableReference nt, ObjRef view)
+    {
+        if (spec.FromClause != null || spec.TopRowFilter != null) throw new SqlError(40000, 16, "UPDATE through a view takes only SET and WHERE in the stand-in.");
+        var names = spec.SetClauses.Select(sc => (sc as AssignmentSetClause)?.Column?.MultiPartIdentifier.Identifiers.Last().Value).ToList();
+        var vt = ViewOf(view, names, false);
+        var alias = nt.Alias?.Value ?? view.Name;
+        var scope = new Scope();
+        scope.Srcs.Add(new Src { Alias = alias, TableName = view.Name, BaseName = view.Name, Cols = vt.Cols });
+        var asTable = new TableInfo { Cols = vt.Cols.Select(c => new ColDef { Name = c.Name, Type = c.Type }).ToList() };
+        var sets = spec.SetClauses.Select(sc => SetClause(sc, asTable, scope, null)).Select((x, i) => (Q(vt.BaseCol[names[i]]), x.expr)).ToList();
+        var where = spec.WhereClause?.SearchCondition != null ? " WHERE " + TBool(spec.WhereClause.SearchCondition, scope) : "";
+        var t = vt.Table;
+        int n = UpdateFromSnapshot($"{t.Schema}.{Q(t.Name)}", $"{Q(alias)}.\"__rid\"", $"({vt.Sql}) AS {Q(alias)}", sets, where);
+        RowCount = n; Done(0xC5, n);
     }
 
     (string sql, Scope scope, string alias) FromForDml(FromClause from, WhereClause wh, TableInfo t, string alias)
@@ -564,6 +658,18 @@ public sealed partial class Engine
 
     void Delete(DeleteSpecification spec)
     {
+        if (ViewTargetOf(DmlTarget(spec.Target, spec.FromClause), out var vn, out var vo))
+        {
+            var vt = ViewOf(vo, null, true);
+            var valias = vn.Alias?.Value ?? vo.Name;
+            var vscope = new Scope();
+            vscope.Srcs.Add(new Src { Alias = valias, TableName = vo.Name, BaseName = vo.Name, Cols = vt.Cols });
+            if (spec.FromClause != null || spec.TopRowFilter != null) throw new SqlError(40000, 16, "DELETE through a view takes only a WHERE clause in the stand-in.");
+            var vwhere = spec.WhereClause?.SearchCondition != null ? " WHERE " + TBool(spec.WhereClause.SearchCondition, vscope) : "";
+            int k = NonQuery($"DELETE FROM {vt.Table.Schema}.{Q(vt.Table.Name)} WHERE rowid IN (SELECT {Q(valias)}.\"__rid\" FROM ({vt.Sql}) AS {Q(valias)}{vwhere})");
+            RowCount = k; Done(0xC4, k);
+            return;
+        }
         var t = TargetTable(DmlTarget(spec.Target, spec.FromClause), out var alias);
         var target = $"{t.Schema}.{Q(t.Name)}";
         int n;

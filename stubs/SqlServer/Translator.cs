@@ -72,6 +72,11 @@ public sealed partial class Engine
                         cols.Add(new Column(ca[i].Name, t, true));
                     }
                     if (ca.Count != cb.Count) throw new SqlError(205, 16, "All queries combined using a UNION, INTERSECT or EXCEPT operator must have an equal number of expressions in their target lists.");
+                    // the value of the lower type converts to the result column's type, as SQL Server does,
+                    // so that equal values of two members are one row and compare as that type
+                    var rc = cols;
+                    a = Recast(a, ca, (i, r) => MemberValue(r, ca[i].Type, rc[i].Type));
+                    b = Recast(b, cb, (i, r) => MemberValue(r, cb[i].Type, rc[i].Type));
                     var op = bq.BinaryQueryExpressionType switch { BinaryQueryExpressionType.Union => bq.All ? "UNION ALL" : "UNION", BinaryQueryExpressionType.Except => "EXCEPT", _ => "INTERSECT" };
                     var sql = $"{a} {op} {b}";
                     if (bq.OrderByClause != null) { var c2 = cols; sql += " ORDER BY " + string.Join(", ", bq.OrderByClause.OrderByElements.Select(o => CompoundOrder(o, c2))); }
@@ -88,6 +93,22 @@ public sealed partial class Engine
             || (q is QuerySpecification qs0 && (qs0.TopRowFilter != null || qs0.OrderByClause != null))
             || (q is QueryParenthesisExpression qp2 && qp2.QueryExpression is QuerySpecification qs1 && (qs1.TopRowFilter != null || qs1.OrderByClause != null));
         return wrap ? $"SELECT * FROM ({sql})" : sql;
+    }
+
+    string MemberValue(string r, SqlType from, SqlType to)
+        => from.IsUnknown || to.IsUnknown || (from.IsString == to.IsString && from.IsDate == to.IsDate && (to.Name != "bit" || from.Name == "bit")) ? r : CoerceTo(null, r, from, to);
+
+    /// <summary>A query whose column i is conv(i, reference to column i) of the given query; that query
+    /// itself when conv changes no column. (Columns of the same name are read by position.)</summary>
+    static string Recast(string sql, List<Column> cols, Func<int, string, string> conv)
+    {
+        var names = cols.Select((c, i) => ColAlias(c, i)).ToList();
+        bool unique = names.Select(n => n.ToLowerInvariant()).Distinct().Count() == names.Count;
+        var refs = names.Select((n, i) => unique ? $"__r.{Q(n)}" : $"__r.\"c{i}\"").ToList();
+        var exprs = refs.Select((r, i) => conv(i, r)).ToList();
+        if (exprs.SequenceEqual(refs)) return sql;
+        var from = unique ? $"({sql})" : $"(SELECT {string.Join(", ", names.Select((_, i) => $"NULL AS \"c{i}\""))} WHERE 0 UNION ALL SELECT * FROM ({sql}))";
+        return $"SELECT {string.Join(", ", exprs.Select((x, i) => x + " AS " + Q(names[i])))} FROM {from} AS __r";
     }
 
     string CompoundOrder(ExpressionWithSortOrder o, List<Column> cols)
@@ -339,20 +360,18 @@ public sealed partial class Engine
                         var sub = TQuery(ip.Subquery.QueryExpression, s, out var sc);
                         var ts = sc.Count > 0 ? sc[0].Type : SqlType.Unknown;
                         if (tx.IsString && ts.IsString) x += " COLLATE TSQL";
-                        else if (tx.IsString && ts.IsNumeric) x = $"__num({x})";
+                        else if (tx.IsString && (IsNumOrBit(ts) || ts.IsDate)) x = Harmonize(ip.Expression, x, tx, ts);
+                        else if (ts.IsString && (IsNumOrBit(tx) || tx.IsDate)) sub = Recast(sub, sc, (i, r) => i == 0 ? Harmonize(null, r, ts, tx) : r);
                         return $"{x} {not}IN ({sub})";
                     }
-                    var vals = new List<string>();
-                    bool str = tx.IsString;
-                    foreach (var v in ip.Values)
-                    {
-                        var vs = TExpr(v, s, out var tv);
-                        vals.Add(Harmonize(v, vs, tv, tx));
-                        if (!tv.IsString && !tv.IsUnknown) str = false;
-                    }
-                    if (tx.IsString && !str && !ip.Values.All(v => v is StringLiteral)) x = $"__num({x})";
+                    // x IN (a, b) is x = a OR x = b: each value compares by its own type with x
+                    var vals = ip.Values.Select(v => (v, sql: TExpr(v, s, out var tv), tv)).ToList();
+                    if (vals.Select(p => p.tv.IsUnknown ? tx.IsString : p.tv.IsString).Distinct().Count() > 1)
+                        return $"{not}(" + string.Join(" OR ", vals.Select(p => { var (l, r) = Compare(ip.Expression, p.v, s); return $"{l} = {r}"; })) + ")";
+                    var tv0 = vals.Select(p => p.tv).FirstOrDefault(t => !t.IsUnknown) ?? tx;
+                    if (tx.IsString && !tv0.IsString) x = Harmonize(ip.Expression, x, tx, tv0);
                     else if (tx.IsString) x += " COLLATE TSQL";
-                    return $"{x} {not}IN ({string.Join(", ", vals)})";
+                    return $"{x} {not}IN ({string.Join(", ", vals.Select(p => Harmonize(p.v, p.sql, p.tv, tx)))})";
                 }
             case LikePredicate lp:
                 {
@@ -610,6 +629,7 @@ public sealed partial class Engine
         if (from == null || to == null) return sql;
         if (IsNumOrBit(to) && from.IsString) return ToNum(node, sql, to);
         if (to.IsDate && from.IsString) return ToDate(node, sql);
+        if (to.IsString && (from.IsNumeric || from.IsDate)) return CoerceTo(node, sql, from, to);
         return sql;
     }
 
