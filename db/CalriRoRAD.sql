@@ -1341,22 +1341,26 @@ FROM dbo.sanad1 AS s1 INNER JOIN dbo.sanad2 AS s2 ON s2.salmali = s1.salmali AND
      LEFT OUTER JOIN dbo.dehyariShow AS d ON d.code_a = s1.code_a AND d.code_sh = s1.code_sh AND d.code_b = s1.code_b AND d.code_da = s1.code_da AND d.code_dy = s1.code_dy
 GO
 
--- Revenue budget lines of the villages in scope with the account names (tafrig_bodje_9, reports).
+-- Revenue budget lines of the villages in scope with the account names (tafrig_bodje_9, reports;
+-- the budget forms' formulas also select on the earlier years' amounts).
 CREATE VIEW [dbo].[budje_pishnahadi_daramad_show] AS
 SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
        s.code_h_t2, s.name_t2, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.mab_boje_p, b.sahm_jari, b.mab_boje_m, b.sahm_jari_m, b.mab_boje_motamem,
-       b.sahm_jarie_motamem, b.mab_boje_motamem_p, b.sahm_jarie_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy
+       b.sahm_jarie_motamem, b.mab_boje_motamem_p, b.sahm_jarie_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy,
+       b.mab_p_v_g_dore_gabl, b.mab_p_b_m_dore_gabl, b.mab_p_v_g_sa_mabna_baravord, b.mab_p_v_g_noh_mabna_baravord
 FROM dbo.budje_pishnahadi_daramad AS b
      INNER JOIN dbo.dehyariShow AS d ON d.code_a = b.code_a AND d.code_sh = b.code_sh AND d.code_b = b.code_b AND d.code_da = b.code_da AND d.code_dy = b.code_dy
      LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
         AND s.code_t = b.code_t AND s.code_t2 = b.code_t2 AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy
 GO
 
--- Current-expense budget lines of the villages in scope with the account names.
+-- Current-expense budget lines of the villages in scope with the account names (and the earlier
+-- years' amounts the budget forms' formulas select on).
 CREATE VIEW [dbo].[budje_pishnahadi_hazinejari_show] AS
 SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.code_t2, s.code_hk, s.name_k, s.code_hm, s.name_m, s.code_ht, s.name_t,
        s.code_h_t2, s.name_t2, s.code_h_t2 AS code_h, b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.tadad_pishnadi, b.mab_pishnadi, b.tadad_mosavab, b.mab_mosavab,
-       b.tadad_motamem, b.mab_motamem, b.tadad_motamem_p, b.mab_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy
+       b.tadad_motamem, b.mab_motamem, b.tadad_motamem_p, b.mab_motamem_p, d.Id, d.Sath, d.sabtos, d.sabtsh, d.sabtba, d.sabtda, d.sabtdy,
+       b.tadad_g_salmagabl, b.mab_g_salmagabl, b.tadad_mosavab_salgab, b.mab_mosavab_salgabl
 FROM dbo.budje_pishnahadi_hazinejari AS b
      INNER JOIN dbo.dehyariShow AS d ON d.code_a = b.code_a AND d.code_sh = b.code_sh AND d.code_b = b.code_b AND d.code_da = b.code_da AND d.code_dy = b.code_dy
      LEFT OUTER JOIN dbo.serch_hasab AS s ON s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m

@@ -104,6 +104,12 @@ End Class
 Public Class bodje_ms_1
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_daramad_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_ms_1.rpt"
@@ -123,6 +129,12 @@ End Class
 
 Public Class bodje_ms_10
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -144,6 +156,12 @@ End Class
 Public Class bodje_ms_3
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_hazinejari_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_ms_3.rpt"
@@ -163,6 +181,12 @@ End Class
 
 Public Class bodje_ms_9
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_9;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -184,6 +208,12 @@ End Class
 Public Class bodje_mt_1
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_daramad_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_mt_1.rpt"
@@ -203,6 +233,12 @@ End Class
 
 Public Class bodje_mt_10
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -224,6 +260,12 @@ End Class
 Public Class bodje_mt_3
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_hazinejari_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_mt_3.rpt"
@@ -243,6 +285,12 @@ End Class
 
 Public Class bodje_mt_9
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_9;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -264,6 +312,12 @@ End Class
 Public Class bodje_mt_p_1
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_daramad_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_mt_p_1.rpt"
@@ -283,6 +337,12 @@ End Class
 
 Public Class bodje_mt_p_10
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -304,6 +364,12 @@ End Class
 Public Class bodje_mt_p_3
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_hazinejari_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_mt_p_3.rpt"
@@ -323,6 +389,12 @@ End Class
 
 Public Class bodje_mt_p_9
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_9;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -344,6 +416,12 @@ End Class
 Public Class bodje_p_1
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_daramad_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_p_1.rpt"
@@ -363,6 +441,12 @@ End Class
 
 Public Class bodje_p_10
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get
@@ -404,6 +488,12 @@ End Class
 Public Class bodje_p_3
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "budje_pishnahadi_hazinejari_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_p_3.rpt"
@@ -443,6 +533,12 @@ End Class
 
 Public Class bodje_p_9
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_9;1"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get

@@ -3,7 +3,8 @@ Imports CrystalDecisions.Shared
 
 ''' <summary>
 ''' Prepares a report before it is shown or printed, as the accounting module's rep_set does: the
-''' report font on its fields, and the sign-in of every table to the reports database.
+''' report font on its fields, and the sign-in of every table to the reports database (the
+''' session's connection, set_data.con).
 ''' </summary>
 Public Module rep_set
     Public NameFont As String = "Tahoma"
@@ -16,11 +17,12 @@ Public Module rep_set
                 If TypeOf obj Is FieldObject Then DirectCast(obj, FieldObject).ApplyFont(style)
             Next
         End If
+        Dim session As New SqlClient.SqlConnectionStringBuilder(set_data.con.ConnectionString)
         Dim connection As New ConnectionInfo
-        connection.ServerName = set_data.ServerName
-        connection.DatabaseName = set_data.databaseName
-        connection.UserID = set_data.user_name
-        connection.Password = set_data.user_pas
+        connection.ServerName = session.DataSource
+        connection.DatabaseName = session.InitialCatalog
+        connection.UserID = session.UserID
+        connection.Password = session.Password
         For Each table As Table In crReportDocument.Database.Tables
             Dim info As TableLogOnInfo = table.LogOnInfo
             info.ConnectionInfo = connection

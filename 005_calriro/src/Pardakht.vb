@@ -10,6 +10,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Pardakht
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "Pardakht1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Pardakht.rpt"

@@ -7,6 +7,12 @@ Option Compare Text
 Public Class Sanade_DarKhastKHaridShora
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad_kol"
+        End Get
+    End Property
+
     ''' <summary>
     ''' Writes are ignored, so the name always points at the embedded file.
     ''' </summary>

@@ -4,6 +4,12 @@ Imports System.ComponentModel
 
 Public Class Sanade_DastorPay
 	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides ReadOnly Property SourceName() As String
+	    Get
+	        Return "sanad2"
+	    End Get
+	End Property
 	
 	Public Overrides Property ResourceName() As String
 		Get

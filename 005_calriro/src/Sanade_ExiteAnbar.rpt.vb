@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Sanade_ExiteAnbar
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "SoratAglam1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Sanade_ExiteAnbar.rpt"

@@ -7,6 +7,12 @@ Option Compare Text
 Public Class amare_daramad_va_hazineye_mahaneh
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "amar;1"
+        End Get
+    End Property
+
     Public Sub New()
         MyBase.New()
     End Sub

@@ -9,6 +9,12 @@ Imports System.ComponentModel
 Public Class bodje_p_10n_m
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             ' The bare file name, without a namespace. The setter discards any value assigned, so

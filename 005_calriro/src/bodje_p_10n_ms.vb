@@ -9,6 +9,12 @@ Imports System.ComponentModel
 Public Class bodje_p_10n_ms
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             ' Only the file name, with no namespace. The setter ignores assigned values, so the

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class bodje_p_10n_mt
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_10;1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_p_10n_mt.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class bodje_p_m_9n
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafrig_bodje_9;1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "bodje_p_m_9n.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class daftare_etebarat_t
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daftar_atabarat"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "daftare_etebarat_t.rpt"

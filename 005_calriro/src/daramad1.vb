@@ -10,6 +10,12 @@ Imports System.ComponentModel
 Public Class daramad1
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daramad1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             ' The setter ignores its value, so the resource name is fixed.

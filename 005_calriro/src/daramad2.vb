@@ -9,6 +9,12 @@ Imports System.ComponentModel
 Public Class daramad2
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daramad1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "daramad2.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class daryaft
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daryaft1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "daryaft.rpt"

@@ -7,6 +7,12 @@ Option Compare Text
 Public Class daryaft1
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daryaft1"
+        End Get
+    End Property
+
     ''' <summary>
     ''' The setters here and in the next two properties discard the value, so callers cannot
     ''' point this class at a different report file.

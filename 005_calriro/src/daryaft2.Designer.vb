@@ -8,6 +8,12 @@ Imports System.ComponentModel
 Public Class daryaft2
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daryaft1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "daryaft2.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class g
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "garardad"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "g.rpt"

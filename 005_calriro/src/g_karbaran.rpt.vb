@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class g_karbaran
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "g_karbaran"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "g_karbaran.rpt"

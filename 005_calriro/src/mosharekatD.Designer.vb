@@ -5,6 +5,12 @@ Imports System.ComponentModel
 Public Class mosharekatD
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daryaftmaliprint"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "mosharekatD.rpt"
@@ -336,6 +342,12 @@ End Class
 
 Public Class mosharekatD2
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daryaftmaliprint"
+        End Get
+    End Property
 
     Public Overrides Property ResourceName() As String
         Get

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class sabte_boodjeye_mosavab
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "boje_kol"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "sabte_boodjeye_mosavab.rpt"

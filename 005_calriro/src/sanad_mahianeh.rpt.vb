@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class sanad_mahianeh
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad_kol"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "sanad_mahianeh.rpt"

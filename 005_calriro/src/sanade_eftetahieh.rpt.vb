@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class sanade_eftetahieh
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "sanade_eftetahieh.rpt"

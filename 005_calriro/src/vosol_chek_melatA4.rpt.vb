@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class vosol_chek_melatA4
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "nagde_vagozari_daryafty1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "vosol_chek_melatA4.rpt"

@@ -10,6 +10,12 @@ Option Strict On
 Public Class vosol_chek_melatA4BdoneBank
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "nagde_vagozari_daryafty1"
+        End Get
+    End Property
+
     ''' <summary>
     ''' The setters of ResourceName, NewGenerator and FullResourceName discard the value, so these
     ''' names cannot be changed at run time.

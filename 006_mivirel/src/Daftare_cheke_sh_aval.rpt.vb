@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Daftare_cheke_sh_aval
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "chek_avaldore_sharkat"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Daftare_cheke_sh_aval.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class DarkhastAnbar
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "DarkastAnbar"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "DarkhastAnbar.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class DarkhastKharid
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "Darkhastkharid"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "DarkhastKharid.rpt"

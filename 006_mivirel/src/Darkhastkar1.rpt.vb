@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Darkhastkar1
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "DarkastKar"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Darkhastkar1.rpt"

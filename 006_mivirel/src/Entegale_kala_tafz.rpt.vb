@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Entegale_kala_tafz
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "entegal_anbar"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Entegale_kala_tafz.rpt"

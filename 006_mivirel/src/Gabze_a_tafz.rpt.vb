@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Gabze_a_tafz
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "g_anbar"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Gabze_a_tafz.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Havale_a_kh_m
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "havale_a"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Havale_a_kh_m.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Havale_masraf_kh
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "havala_masraf_dakhali1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Havale_masraf_kh.rpt"

@@ -7,6 +7,12 @@ Option Explicit On
 ''' </summary>
 Public Class Havale_masraf_tafz
 	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides ReadOnly Property SourceName() As String
+	    Get
+	        Return "havala_masraf_dakhali1"
+	    End Get
+	End Property
 	
 	''' <summary>
 	''' This must stay the file name of the embedded report. The getter is fixed and the setter

@@ -9,6 +9,12 @@ Option Explicit On
 Public Class RPTasnad
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "RPTasnad.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class RPTrozname_kol_24
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daftarrozname"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "RPTrozname_kol_24.rpt"

@@ -7,6 +7,12 @@ Option Explicit On
 <Global.System.Serializable()>  _
 Public Class RPTrozname_kol_29
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daftarrozname"
+        End Get
+    End Property
     
     Public Overrides Property ResourceName() As String
         Get

@@ -8,6 +8,12 @@ Option Explicit On
 Public Class RPTroznem_moin
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "rozname_moin"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "RPTroznem_moin.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class RPTroznem_motabg_radif
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "yaft_sanad_kol"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "RPTroznem_motabg_radif.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class basatan_hasab_d
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "yaft_sanad_kol"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "basatan_hasab_d.rpt"

@@ -5,6 +5,12 @@
 Public Class basatan_hasab_m
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "yaft_sanad_kol"
+        End Get
+    End Property
+
     ''' <summary>
     ''' Assignments to this and the other overridden properties below are ignored; the getter always
     ''' returns the fixed value.

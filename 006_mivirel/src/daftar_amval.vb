@@ -5,6 +5,12 @@
 Public Class daftar_amval
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daftar_amval"
+        End Get
+    End Property
+
     ''' <summary>
     ''' Assignments to this and the other overridden properties are ignored.
     ''' </summary>

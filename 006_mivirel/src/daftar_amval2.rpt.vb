@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class daftar_amval2
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "daftar_amval"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "daftar_amval2.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class entegal_b_a_m
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "entegal_anbar_m"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "entegal_b_a_m.rpt"

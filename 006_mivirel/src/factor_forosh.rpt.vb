@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class factor_forosh
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "factor_forosh2"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "factor_forosh.rpt"

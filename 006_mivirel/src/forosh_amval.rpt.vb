@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class forosh_amval
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "forosh_amval_show"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "forosh_amval.rpt"

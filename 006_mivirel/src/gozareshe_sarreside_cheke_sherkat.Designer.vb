@@ -1,6 +1,12 @@
 Public Class gozareshe_sarreside_cheke_sherkat
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "chek_kol_sh"
+        End Get
+    End Property
+
 	Public Overrides Property ResourceName() As String
 		Get
 			Return "gozareshe_sarreside_cheke_sherkat.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class gozareshe_sarresideh_chek_moshtarian
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "chek_kol_m"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "gozareshe_sarresideh_chek_moshtarian.rpt"

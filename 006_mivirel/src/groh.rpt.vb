@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class groh
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "groh_kala"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "groh.rpt"

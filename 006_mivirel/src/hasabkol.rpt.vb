@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class hasabkol
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "hasab_kol"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "hasabkol.rpt"

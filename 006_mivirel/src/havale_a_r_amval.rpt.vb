@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class havale_a_r_amval
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "havale_a"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "havale_a_r_amval.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class havale_m_d
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "havala_masraf_dakhali2"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "havale_m_d.rpt"

@@ -6,6 +6,12 @@ Option Explicit On
 ''' </summary>
 Public Class kala1
 	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides ReadOnly Property SourceName() As String
+	    Get
+	        Return "kala1"
+	    End Get
+	End Property
 	
 	Public Overrides Property ResourceName() As String
 		Get

@@ -7,6 +7,12 @@ Option Explicit On
 ''' </summary>
 Public Class moein1
 	Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+	Public Overrides ReadOnly Property SourceName() As String
+	    Get
+	        Return "hasab_moein"
+	    End Get
+	End Property
 	
 	Public Overrides Property ResourceName() As String
 		Get

@@ -9,6 +9,12 @@ Option Explicit On
 Public Class moror_daryaft
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "moror_daryaft"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "moror_daryaft.rpt"

@@ -9,6 +9,12 @@ Option Explicit On
 Public Class moror_pay
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "moro_pardakht"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "moror_pay.rpt"

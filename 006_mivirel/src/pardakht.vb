@@ -9,6 +9,12 @@ Option Explicit On
 Public Class pardakht
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "pardakht1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "pardakht.rpt"

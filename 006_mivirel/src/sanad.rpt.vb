@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class sanad
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad_1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "sanad.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class sanad1
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sanad"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "sanad1.rpt"

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class soratjalasetahvil
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "SoratjalaseTahvil1"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "soratjalasetahvil.rpt"

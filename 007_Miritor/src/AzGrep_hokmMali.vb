@@ -15,6 +15,12 @@ Imports System.ComponentModel
 Public Class AzGrep_hokmMali
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
+
     ''' <summary>
     ''' Short name of the embedded layout. The setter discards any value, so this wrapper always
     ''' stays tied to this one file.

@@ -6,10 +6,22 @@ Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class AzGrep_hokmAMali
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class AzGrep_hokmB
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class ListAvamel
@@ -34,6 +46,12 @@ End Class
 
 Public Class MamoriyatKh
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_M_Mamoriyat"
+        End Get
+    End Property
 End Class
 
 Public Class MamoriyatRiz
@@ -54,22 +72,52 @@ End Class
 
 Public Class g_karbaran
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "g_karbaran"
+        End Get
+    End Property
 End Class
 
 Public Class groh_markaze_hazine
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "markaz_hazene"
+        End Get
+    End Property
 End Class
 
 Public Class hesab_kol
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "kol_hasab"
+        End Get
+    End Property
 End Class
 
 Public Class hesab_moein
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "moein_hasab"
+        End Get
+    End Property
 End Class
 
 Public Class hesab_tafsily
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "tafsili_hasab"
+        End Get
+    End Property
 End Class
 
 Public Class rep_fish_hogog
@@ -118,66 +166,162 @@ End Class
 
 Public Class rep_hokmA
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmA2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmAMali
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmB
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmB2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmC
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmC1
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Hogog"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmC2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmCA
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmCA2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmD
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmD2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmDA
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmF
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmF1
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmMaliNazer2
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_hokmkar
@@ -186,6 +330,12 @@ End Class
 
 Public Class rep_hokmpemani
     Inherits ReportClass
+
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
 End Class
 
 Public Class rep_list_hogog_bang

@@ -13,6 +13,12 @@ Imports System.ComponentModel
 Public Class groh_hesabha
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "goroh_hasab"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             ' Short resource name; the setter discards writes, so the layout is fixed.

@@ -7,6 +7,12 @@
 Public Class rep_hokmMaliAsli
 Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+Public Overrides ReadOnly Property SourceName() As String
+    Get
+        Return "p_Ev_Ahkam_Moshakhasat_show"
+    End Get
+End Property
+
   ''' <summary>
   ''' Only the base constructor runs here. The report layout itself is found through the resource
   ''' name properties below.

@@ -9,6 +9,12 @@ Imports System.ComponentModel
 Public Class rep_hokmMaliNazer
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "p_Ev_Ahkam_Moshakhasat_show"
+        End Get
+    End Property
+
     ''' <summary>
     ''' The setter discards the value, so the name stays fixed whatever the base class or a caller
     ''' assigns.

@@ -90,7 +90,18 @@ namespace CrystalDecisions.Windows.Forms
             if (doc == null) return;
             labels.Items.Add(new ListViewItem(new[] { "", doc.Name }));
             foreach (var l in PlainReport.Labels(doc)) labels.Items.Add(new ListViewItem(new[] { l.Key, l.Value }));
-            foreach (DataTable t in doc.Data.Tables)
+            DataSet rows;
+            try
+            {
+                rows = doc.Rows();
+            }
+            catch (Exception ex)
+            {
+                // As the viewer tells that the report's data could not be read.
+                labels.Items.Add(new ListViewItem(new[] { "Error", ex.Message }));
+                return;
+            }
+            foreach (DataTable t in rows.Tables)
             {
                 var page = new TabPage(t.TableName);
                 var grid = new DataGridView

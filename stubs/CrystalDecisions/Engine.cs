@@ -1,6 +1,7 @@
 // Stand-in for Crystal Reports' CrystalDecisions.CrystalReports.Engine (a report renderer, not rebuilt).
 // A report keeps what the program gives it: the file it was loaded from, its data source tables,
-// its parameter values, its selection formula and the text set on its objects. There is no .rpt
+// its parameter values, its selection formula and the text set on its objects; handed no tables,
+// it reads the rows of the source its report class names (SourceRows). There is no .rpt
 // layout: sections, objects and parameters are made as the program (or a designer-made report
 // class) asks for them by position or name. Export, print and the viewer show those plainly.
 using System;
@@ -22,6 +23,7 @@ namespace CrystalDecisions.CrystalReports.Engine
         private ReportDefinition reportDefinition;
         private Database database;
         private bool discovered;
+        private bool given;
 
         public string FileName { get; set; } = "";
         public bool IsLoaded { get; private set; }
@@ -31,11 +33,17 @@ namespace CrystalDecisions.CrystalReports.Engine
         public DataDefinition DataDefinition { get { Discover(); return dataDefinition; } }
         public ReportDefinition ReportDefinition { get { Discover(); return reportDefinition; } }
 
-        /// <summary>The data source tables, each with the logon the program applies to it.</summary>
-        public Database Database { get { return database ?? (database = new Database(data)); } }
+        /// <summary>
+        /// The table, view or procedure (named "name;1", as the formulas name one) the report reads
+        /// its rows from when it is handed none: the report class names it, as its .rpt file did.
+        /// </summary>
+        public virtual string SourceName { get { return ""; } }
 
-        /// <summary>The tables given by SetDataSource, as they were when given.</summary>
-        internal DataSet Data { get { return data; } }
+        /// <summary>The data source tables (those handed over, else the report's source), each with the logon the program applies to it.</summary>
+        public Database Database { get { return database ?? (database = new Database(data, given ? "" : SourceName)); } }
+
+        /// <summary>The tables given by SetDataSource, as they were when given; else the rows the report reads from its source.</summary>
+        internal DataSet Rows() { return given ? data : SourceRows.Read(this); }
 
         /// <summary>Keeps the file name; the layout in it is not read.</summary>
         public virtual void Load(string filename)
@@ -47,6 +55,7 @@ namespace CrystalDecisions.CrystalReports.Engine
         public void SetDataSource(DataSet dataSet)
         {
             data = dataSet == null ? new DataSet() : dataSet.Copy();
+            given = true;
             database = null;
         }
 
@@ -55,6 +64,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             var ds = new DataSet();
             if (dataTable != null) ds.Tables.Add(dataTable.Copy());
             data = ds;
+            given = true;
             database = null;
         }
 
@@ -80,6 +90,7 @@ namespace CrystalDecisions.CrystalReports.Engine
         public void Close()
         {
             data = new DataSet();
+            given = false;
             database = null;
         }
 
@@ -346,9 +357,11 @@ namespace CrystalDecisions.CrystalReports.Engine
     /// <summary>The report's data source tables.</summary>
     public class Database
     {
-        internal Database(DataSet data)
+        internal Database(DataSet data, string source)
         {
-            Tables = new Tables(data.Tables.Cast<DataTable>().Select(t => new Table(t.TableName)));
+            var names = data.Tables.Cast<DataTable>().Select(t => t.TableName).ToList();
+            if (names.Count == 0 && !string.IsNullOrEmpty(source)) names.Add(source);
+            Tables = new Tables(names.Select(n => new Table(n)));
         }
 
         public Tables Tables { get; }

@@ -48,7 +48,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             var sb = new StringBuilder();
             sb.AppendLine(report.Name);
             foreach (var l in Labels(report)) sb.AppendLine(l.Key + ": " + l.Value);
-            foreach (DataTable t in report.Data.Tables)
+            foreach (DataTable t in report.Rows().Tables)
             {
                 sb.AppendLine();
                 sb.AppendLine(t.TableName);
@@ -67,7 +67,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             sb.Append("<h1>").Append(h(report.Name)).Append("</h1>\n<dl>\n");
             foreach (var l in Labels(report)) sb.Append("<dt>").Append(h(l.Key)).Append("</dt><dd>").Append(h(l.Value)).Append("</dd>\n");
             sb.Append("</dl>\n");
-            foreach (DataTable t in report.Data.Tables)
+            foreach (DataTable t in report.Rows().Tables)
             {
                 sb.Append("<h2>").Append(h(t.TableName)).Append("</h2>\n<table border=\"1\">\n<tr>");
                 foreach (DataColumn c in t.Columns) sb.Append("<th>").Append(h(c.ColumnName)).Append("</th>");
@@ -114,7 +114,7 @@ namespace CrystalDecisions.CrystalReports.Engine
         /// <summary>A sheet per data source table (header row, then the rows), and one of the labels.</summary>
         private static void WriteWorkbook(ReportDocument report, IWorkbook book, string fileName)
         {
-            foreach (DataTable t in report.Data.Tables)
+            foreach (DataTable t in report.Rows().Tables)
             {
                 var sheet = book.CreateSheet(SheetName(book, t.TableName));
                 var head = sheet.CreateRow(0);

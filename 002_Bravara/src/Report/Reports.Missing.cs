@@ -46,6 +46,7 @@ namespace Bravara.Report {
     }
 
     public class RptAvarez : CrystalDecisions.CrystalReports.Engine.ReportClass {
+        public override string SourceName { get { return "Table_AR_Mohasebe_ZirList"; } }
         public override string ResourceName { get { return "RptAvarez.rpt"; } set { } }
         public override bool NewGenerator { get { return true; } set { } }
         public override string FullResourceName { get { return "Bravara.Report.RptAvarez.rpt"; } set { } }
