@@ -21,18 +21,19 @@ Public Class ReportTests
     ' thousand rials.
     <Fact>
     Public Sub SettlementForm10ShowsTheExpenseRowsOfTheKindChosen()
-        Jobs.Start("1402")
-        Jobs.OneCouncilInScope()
-        Jobs.Exec(set_data.con, "insert into sal_mali (code, name, shoro, payan, code_a, code_dy) values (1402, N'1402', '1402/01/01', '1402/12/29', @p0, @p1)", Jobs.Codes(0), Jobs.Codes(4))
-        Dim c = Jobs.Codes
-        For Each k In {1, 3}
-            Jobs.Exec(set_data.con, "insert into budje_pishnahadi_hazinejari (salmali, code_g, code_k, code_m, code_t, code_t2, mab_pishnadi, mab_mosavab, mab_motamem, mab_motamem_p, code_a, code_sh, code_b, code_da, code_dy) values (1402, 7, @p0, 1, 1, 1, @p1, @p1, @p1, @p1, @p2, @p3, @p4, @p5, @p6)",
-                      k, k * 30000000D, c(0), c(1), c(2), c(3), c(4))
-            Jobs.Voucher(1402, k, "1402/03/10", 7, k, 1, 1, 1, k * 2000000D, 0)
+        Jobs.Councils(1402)
+        ' Council A chosen; council B's spending of the same kind is left out.
+        For Each c As String() In {Jobs.A, Jobs.B}
+            For Each k In {1, 3}
+                Jobs.Exec(Jobs.Db("CalriRoRAD"), "insert into budje_pishnahadi_hazinejari (salmali, code_g, code_k, code_m, code_t, code_t2, mab_pishnadi, mab_mosavab, mab_motamem, mab_motamem_p, code_a, code_sh, code_b, code_da, code_dy) values (1402, 7, @p0, 1, 1, 1, @p1, @p1, @p1, @p1, @p2, @p3, @p4, @p5, @p6)",
+                          k, k * 30000000D, c(0), c(1), c(2), c(3), c(4))
+                Jobs.Voucher(c, 1402, k, "1402/03/10", 7, k, 1, 1, 1, k * 2000000D, 0)
+            Next
         Next
         ' Spending after the date is left out.
-        Jobs.Voucher(1402, 9, "1402/09/10", 7, 3, 1, 1, 1, 1000000D, 0)
+        Jobs.Voucher(Jobs.A, 1402, 9, "1402/09/10", 7, 3, 1, 1, 1, 1000000D, 0)
         Dim f = Jobs.ReportsWindow(1)
+        Jobs.ChooseScope(f, Jobs.A)
         Jobs.Field(Of ComboBox)(f, "c21").SelectedIndex = 1
         Jobs.Field(Of ComboBox)(f, "c11").SelectedIndex = 0
         Jobs.Field(Of ComboBox)(f, "c31").SelectedIndex = 2
