@@ -134,15 +134,14 @@ Partial Public Class Frm_EP_Company1
                     Exit Sub
                 End Try
                 Try
-                    con2.Close()
+                    ' A closing bracket in the name is doubled so the name stays one bracketed
+                    ' identifier. The rename runs on the connection the attach used.
+                    Call New SqlClient.SqlCommand("USE master;   ALTER DATABASE FENSAROAllEmpaty   Modify Name = [" & t2.Text.Trim.Replace("]", "]]") & "] ;    ", con2).ExecuteNonQuery()
                 Catch ex As Exception
 
                 End Try
-
                 Try
-                    ' A closing bracket in the name is doubled so the name stays one bracketed
-                    ' identifier.
-                    objDbfunctions.FunQry("USE master;   ALTER DATABASE FENSAROAllEmpaty   Modify Name = [" & t2.Text.Trim.Replace("]", "]]") & "] ;    ", ClsFunction.DataType.DataTable)
+                    con2.Close()
                 Catch ex As Exception
 
                 End Try

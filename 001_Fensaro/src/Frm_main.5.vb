@@ -95,7 +95,7 @@ Partial Public Class Frm_main
             Dim dt_TIdk As New DataTable
             dt_TIdk = DirectCast(objDbfunctions.FunQry_Sys("select TIdk from shercat   ", ClsFunction.DataType.DataTable), DataTable)
             Dim TIdk As String = "0"
-            If dt_TIdk.Rows.Count > 0 Then
+            If dt_TIdk.Rows.Count > 0 AndAlso Not IsDBNull(dt_TIdk.Rows(0)("TIdk")) Then
                 SplashScreen111.Opacity = 0.00
                 Call SplashScreen111.Show()
                 SplashScreen111.t_d.Text = System.Text.Encoding.UTF8.GetString(CType(dt_TIdk.Rows(0)("TIdk"), Byte())).ToString
