@@ -76,7 +76,7 @@ Public Class Frm_takheir_ramze_karbar
             Da.SelectCommand.Connection = set_data.con_Sys
             Da.SelectCommand.CommandText = "SELECT * FROM User_Sys where code=@code and ramze=@ramze "
             Da.SelectCommand.Parameters.AddWithValue("@code", TextBox1.Text)
-            Da.SelectCommand.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox3.Text), "ENCRYPTION_KEY"))
+            Da.SelectCommand.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox3.Text), "alid"))
 
             Da.SelectCommand.CommandType = CommandType.Text
             Da.Fill(Ds, "User_Sys")
@@ -90,16 +90,16 @@ Public Class Frm_takheir_ramze_karbar
 
                 Sc.CommandText = " update User_Sys set ramze=@ramze where code=@code"
                 Sc.CommandType = CommandType.Text
-                Sc.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox4.Text), "ENCRYPTION_KEY"))
+                Sc.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox4.Text), "alid"))
                 Sc.Parameters.AddWithValue("@code", TextBox1.Text)
 
                 Sc.ExecuteNonQuery()
 
                 Dim code As String = Replace(TextBox1.Text, "'", "''")
-                modPublic.objDbfunctions.FunQry_Sys(" update Vorod_mali set ramze='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "ENCRYPTION_KEY"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
+                modPublic.objDbfunctions.FunQry_Sys(" update Vorod_mali set ramze='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "alid"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
                 modPublic.objDbfunctions.FunQry_Sys(" update vorod_dabirkhane set pas='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "ENCRYPTION_KEY"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
                 modPublic.objDbfunctions.FunQry_Sys(" update vorod_payroll set pas='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "ENCRYPTION_KEY"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
-                modPublic.objDbfunctions.FunQry_Sys(" update Vorod_dehyari set ramze='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "DEHYARI_ENCRYPTION_KEY"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
+                modPublic.objDbfunctions.FunQry_Sys(" update Vorod_dehyari set ramze='" & Replace(Encryptor.EncryptText(Trim(TextBox4.Text), "alid"), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
                 modPublic.objDbfunctions.FunQryAnbar(" update vorod set ramze='" & Replace(Form_tarif_karbar_a.Translate(Trim(TextBox4.Text)), "'", "''") & "' where code='" & code & "'", ClsFunction.DataType.DataTable)
 
                 Pmsgbox.ShowMessage(1, ".کاربر با مشخصات فوق ثبت شد ", "پیغام ", vbOKOnly, vbInformation, vbOKOnly + vbDefaultButton1, vbOKOnly + vbMsgBoxRight, vbOKOnly)

@@ -26,7 +26,7 @@ Partial Public Class Frm_tarif_karbar_mali
         Dim cmd As New SqlCommand
         cmd.Parameters.AddWithValue("@code", Val(TextBox1.Text))
         cmd.Parameters.AddWithValue("@name", Trim(TextBox2.Text))
-        cmd.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox3.Text), "ENCRYPTION_KEY_PLACEHOLDER"))
+        cmd.Parameters.AddWithValue("@ramze", Encryptor.EncryptText(Trim(TextBox3.Text), "alid"))
         For i As Integer = 0 To flags.Length - 1
             cols.Add("a" & (i + 1))
             cmd.Parameters.AddWithValue("@a" & (i + 1), flags(i))
