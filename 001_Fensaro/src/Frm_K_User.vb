@@ -184,6 +184,7 @@ Public Class Frm_K_User
             Try
                 If File.Exists(Frm_vorod.buffer & "\calriro.exe") Then
                     Frm_tarif_karbarDehyari2.del()
+                    Frm_tarif_karbar_mali.del()
                 End If
             Catch ex As Exception
             End Try

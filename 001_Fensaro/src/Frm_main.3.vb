@@ -12,7 +12,7 @@ Partial Public Class Frm_main
 
 #Region "menu mali Shahrdari Fensaro3_demo"
 
-    Private Sub مديريتشرکتهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مدیریتشرکتهاToolStripMenuItem.Click
+    Private Sub مديريتشرکتهاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مدیریتشرکتهاToolStripMenuItem.Click, ToolStripMenuItem2.Click
         Frm_EP_Company1.ShowDialog()
         Frm_EP_Company1.Dispose()
     End Sub
@@ -25,12 +25,16 @@ Partial Public Class Frm_main
         Frm_tarif_karbar_yekparche.Dispose()
     End Sub
 
-    Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دربارهماToolStripMenuItem.Click
+    Private Sub دربارهماToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles دربارهماToolStripMenuItem.Click, ToolStripMenuItem13.Click
         Frm_darbare.ShowDialog()
         Frm_darbare.Dispose()
     End Sub
 
-    Private Sub خروجToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles خروجToolStripMenuItem.Click
+    Private Sub چاپفاکتورToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپفاکتورToolStripMenuItem.Click
+        Frm_vorod.TestUpdateClike()
+    End Sub
+
+    Private Sub خروجToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles خروجToolStripMenuItem.Click, ToolStripMenuItem16.Click
         Me.Close()
     End Sub
 
