@@ -385,7 +385,7 @@ Partial Public Class Frm_EP_Company1
         Return builder.ConnectionString
     End Function
 
-    Private Sub Frm_EP_Company_Load(sender As Object, e As EventArgs)
+    Private Sub Frm_EP_Company_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -392,7 +392,7 @@ Partial Public Class Frm_vorod
         Me.Dispose()
     End Sub
 
-    Private Sub Frm_vorod_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Frm_vorod_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
 
     End Sub
 
@@ -479,15 +479,15 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub Frm_vorod_LocationChanged(sender As Object, e As EventArgs)
+    Private Sub Frm_vorod_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
 
     End Sub
 
-    Private Sub Frm_vorod_MenuComplete(sender As Object, e As EventArgs)
+    Private Sub Frm_vorod_MenuComplete(sender As Object, e As EventArgs) Handles Me.MenuComplete
 
     End Sub
 
-    Private Sub Frm_vorod_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Frm_vorod_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
     End Sub
 
@@ -505,7 +505,7 @@ Partial Public Class Frm_vorod
         t1.Focus()
     End Sub
 
-    Private Sub ReflectionLabel1_Click(sender As Object, e As EventArgs)
+    Private Sub ReflectionLabel1_Click(sender As Object, e As EventArgs) Handles ReflectionLabel1.Click
 
     End Sub
 
