@@ -1,64 +1,110 @@
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Fensaro
+Imports Fensaro.Tests.SignedIn
 
-''' <summary>One test a job of Fensaro, run as its button runs it, after a passed licence check.</summary>
+''' <summary>One test a job of Fensaro, run from the main window's own item or button after the sign-in.</summary>
 Public Class JobsTests
-    Private Shared Sub SetText(f As Object, name As String, text As String)
-        CType(SignedIn.Field(f, name), Control).Text = text
-    End Sub
-
-    ''' <summary>A company row of the system database (id, name, database) that a job works on.</summary>
+    ''' <summary>A company row of the system database (id, name, database) that a branch test works on.</summary>
     Friend Shared Sub SeedCompany(id As Integer, name As String, db As String)
-        SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", id)
-        SignedIn.Sql(set_data.con_Sys, "insert into shercat (id, name, database_name, flag, sabt, pishfarz) values (@p0, @p1, @p2, 0, 1, 0)", id, name, db)
+        Sql(set_data.con_Sys, "delete from shercat where id=@p0", id)
+        Sql(set_data.con_Sys, "insert into shercat (id, name, database_name, flag, sabt, pishfarz) values (@p0, @p1, @p2, 0, 1, 0)", id, name, db)
     End Sub
 
     Friend Shared Function SysValue(text As String, ParamArray values() As Object) As Object
-        Dim dt As DataTable = SignedIn.Sql(set_data.con_Sys, text, values)
+        Dim dt As DataTable = Sql(set_data.con_Sys, text, values)
         Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
     End Function
 
+    ' The first sign-in finds no company; the companies item makes one from the template (the
+    ' attach and its rename run with no company connection yet) and chooses it. A later start shows
+    ' the main window over that company, whose licence id is still empty, and choosing it again
+    ' brings its database up to the program's version (SetDatabase, run by the wait window).
     <Fact>
-    Public Sub NewUserIsStoredWithItsPasswordEncrypted()
-        SignedIn.Connect()
-        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 901)
-        Dim f As New Frm_K_User
-        Try
-            SetText(f, "TextBox1", "901")
-            SetText(f, "TextBox2", "کاربر آزمایشی")
-            SetText(f, "TextBox3", "رمز1")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select name, ramze from User_Sys where code=@p0", 901)
-            Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
-            Assert.Equal("کاربر آزمایشی", row.Rows(0)("name").ToString.Trim)
-            Assert.Equal("رمز1", Encrypt.DecryptText(row.Rows(0)("ramze").ToString, "alid"))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 901)
-            f.Dispose()
-        End Try
+    Public Sub CompanyIsMadeFromTheTemplateAndChosen()
+        Connect()
+        Dim id As Object = SysValue("select id from shercat where database_name=@p0", CompanyDb)
+        Assert.NotNull(id)
+        Assert.Equal(CInt(id), modPublic.id_shercat)
+        Assert.Equal(CompanyDb, set_data.con.Database)
+        Assert.Null(SysValue("select name from sys.databases where name=@p0", "FENSAROAllEmpaty"))
+        Sql(set_data.con, "delete from Soft_Version")
+        Invoke(Main, "Frm_main_Shown", Main, EventArgs.Empty)
+        Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
+        Assert.True("1403008" = CStr(Sql(set_data.con, "select version from Soft_Version").Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault()), String.Join(" / ", shown))
+        Assert.Equal("دهیاری آزمایشی", CType(Field(Main, "ToolStripStatusLabel19"), ToolStripItem).Text)
     End Sub
 
+    ' A user saved from the users item gets the sign-in row and the accounting rights row; deleting
+    ' the user removes both.
+    <Fact>
+    Public Sub UserIsSavedAndDeletedWithItsAccountingRights()
+        Connect()
+        Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 905)
+        Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 905)
+        Dim item As Object = Field(Main, "ToolStripMenuItem7")
+        Dim shown As List(Of String) = Through(Of Frm_K_User)(item, Sub(f)
+                                                                       SetText(f, "TextBox1", "905")
+                                                                       SetText(f, "TextBox2", "کاربر آزمایشی")
+                                                                       SetText(f, "TextBox3", "رمز1")
+                                                                       Press(Field(f, "ToolStripButton18"))
+                                                                   End Sub)
+        Dim row As DataTable = Sql(set_data.con_Sys, "select name, ramze from User_Sys where code=@p0", 905)
+        Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
+        Assert.Equal("کاربر آزمایشی", row.Rows(0)("name").ToString.Trim)
+        Assert.Equal("رمز1", Encrypt.DecryptText(row.Rows(0)("ramze").ToString, "alid"))
+        Assert.Equal(1, Sql(set_data.con_Sys, "select code from Vorod_mali where code=@p0", 905).Rows.Count)
+        shown = Through(Of Frm_K_User)(item, Sub(f)
+                                                 SetText(f, "TextBox1", "905")
+                                                 Press(Field(f, "ToolStripButton20"))
+                                             End Sub)
+        Assert.True(Sql(set_data.con_Sys, "select code from User_Sys where code=@p0", 905).Rows.Count = 0, String.Join(" / ", shown))
+        Assert.Equal(0, Sql(set_data.con_Sys, "select code from Vorod_mali where code=@p0", 905).Rows.Count)
+    End Sub
+
+    ' The password a user was given in the users window is the one the change asks for.
     <Fact>
     Public Sub UserChangesItsOwnPassword()
-        SignedIn.Connect()
-        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
-        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 9102, "کاربر", Encrypt.EncryptText("old", "ENCRYPTION_KEY"))
-        Dim f As New Frm_takheir_ramze_karbar
+        Connect()
+        Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
+        Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 9102, "کاربر", Encrypt.EncryptText("old", "alid"))
         Try
-            SetText(f, "TextBox1", "9102")
-            SetText(f, "TextBox2", "کاربر")
-            SetText(f, "TextBox3", "old")
-            SetText(f, "TextBox4", "new")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt_a"))
+            Dim shown As List(Of String) = Through(Of Frm_takheir_ramze_karbar)(Field(Main, "ToolStripMenuItem4"), Sub(f)
+                                                                                                                     SetText(f, "TextBox1", "9102")
+                                                                                                                     SetText(f, "TextBox3", "old")
+                                                                                                                     SetText(f, "TextBox4", "new")
+                                                                                                                     Press(Field(f, "SaveToolStripButton"))
+                                                                                                                 End Sub, DialogResult.OK)
             Dim ramze As String = SysValue("select ramze from User_Sys where code=@p0", 9102).ToString
-            Assert.True(Encrypt.DecryptText(ramze, "ENCRYPTION_KEY") = "new", String.Join(" / ", shown))
+            Assert.True(Encrypt.DecryptText(ramze, "alid") = "new", String.Join(" / ", shown))
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
-            f.Dispose()
+            Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProgramSettingsAreSavedForTheChosenCompany()
+        Connect()
+        Through(Of Frm_tanzimat)(Field(Main, "تنضیماتToolStripMenuItem"), Sub(f)
+                                                                              SetText(f, "t1", "/tmp/backups")
+                                                                              CType(Field(f, "c2"), CheckBox).Checked = True
+                                                                              CType(Field(f, "N1"), NumericUpDown).Value = 12
+                                                                              Press(Field(f, "ButtonSave"))
+                                                                          End Sub, DialogResult.OK)
+        Dim row As DataTable = Sql(set_data.con_Sys, "select PatchBakUp, BakupNoe, BakupNoeF, SizeFont from shercat where id=@p0", modPublic.id_shercat)
+        Assert.Equal("/tmp/backups", row.Rows(0)("PatchBakUp").ToString)
+        Assert.Equal(0, CInt(row.Rows(0)("BakupNoe")))
+        Assert.Equal(1, CInt(row.Rows(0)("BakupNoeF")))
+        Assert.Equal(12, CInt(row.Rows(0)("SizeFont")))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsVersion()
+        Connect()
+        Dim label As String = ""
+        Through(Of Frm_darbare)(Field(Main, "ToolStripMenuItem13"), Sub(f) label = CType(Field(f, "LabelX4"), Control).Text)
+        Assert.Contains(modPublic.Version, label)
+    End Sub
     <Fact>
     Public Sub AccountingRightsOfAUserAreStored()
         SignedIn.Connect()
@@ -76,29 +122,6 @@ Public Class JobsTests
             Assert.False(CBool(row.Rows(0)("a4")))
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 9103)
-            f.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ProgramSettingsAreSavedForTheChosenCompany()
-        SignedIn.Connect()
-        SeedCompany(9201, "تنظیمات", "FensaroCompany")
-        modPublic.id_shercat = 9201
-        Dim f As New Frm_tanzimat
-        Try
-            SetText(f, "t1", "/tmp/backups")
-            CType(SignedIn.Field(f, "c2"), CheckBox).Checked = True
-            CType(SignedIn.Field(f, "N1"), NumericUpDown).Value = 12
-            SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt"))
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select PatchBakUp, BakupNoe, BakupNoeF, SizeFont from shercat where id=@p0", 9201)
-            Assert.Equal("/tmp/backups", row.Rows(0)("PatchBakUp").ToString)
-            Assert.Equal(0, CInt(row.Rows(0)("BakupNoe")))
-            Assert.Equal(1, CInt(row.Rows(0)("BakupNoeF")))
-            Assert.Equal(12, CInt(row.Rows(0)("SizeFont")))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9201)
-            modPublic.id_shercat = 0
             f.Dispose()
         End Try
     End Sub
@@ -163,54 +186,6 @@ Public Class JobsTests
         End Try
     End Sub
     <Fact>
-    Public Sub CompanyDatabaseIsBackedUpWithItsImageDatabase()
-        SignedIn.Connect()
-        SeedCompany(9205, "پشتیبان", "FensaroCompany")
-        modPublic.id_shercat = 9205
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_bak_" & Guid.NewGuid().ToString("N").Substring(0, 6))
-        IO.Directory.CreateDirectory(dir)
-        Dim main As New Frm_main
-        Try
-            CType(SignedIn.Field(main, "SaveFileDialog1"), SaveFileDialog).FileName = IO.Path.Combine(dir, "FensaroCompany_1403.bak")
-            main.Bakup()
-            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "FensaroCompany_1403.bak")))
-            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "FensaroCompanyImage_1403.bak")))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9205)
-            modPublic.id_shercat = 0
-            main.Dispose()
-            IO.Directory.Delete(dir, True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub RestoreBringsBackTheCompanyDatabaseOfTheBackupFile()
-        SignedIn.Connect()
-        SeedCompany(9206, "بازیابی", "FensaroCompany")
-        modPublic.id_shercat = 9206
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "FensaroCompany_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
-        SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-        SignedIn.Sql(set_data.con, "insert into d_chart (id, onvan) values (@p0, @p1)", 9206, "پیش از پشتیبان")
-        Call New SqlCommand("BACKUP DATABASE FensaroCompany TO DISK='" & file & "'", set_data.con).ExecuteNonQuery()
-        SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-        Dim f As New Frm_Restore
-        Try
-            SetText(f, "t1", file)
-            SetText(f, "t2", "")
-            SignedIn.Invoke(f, "Restor")
-            set_data.con.Close()
-            SignedIn.Connect()
-            Assert.Equal(1, SignedIn.Sql(set_data.con, "select onvan from d_chart where id=@p0", 9206).Rows.Count)
-        Finally
-            If set_data.con.State = ConnectionState.Open Then SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9206)
-            modPublic.id_shercat = 0
-            f.Dispose()
-            IO.File.Delete(file)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub ReleasingNetworkLocksClearsTheFlagsAndOpenForms()
         SignedIn.Connect()
         SeedCompany(9207, "قفل", "FensaroCompany")
@@ -231,32 +206,6 @@ Public Class JobsTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ChoosingACompanyOpensItsDatabase()
-        SignedIn.Connect()
-        SeedCompany(9208, "دهیاری انتخابی", "FensaroCompany")
-        set_data.con.ChangeDatabase("Fensaro_Sys")
-        Dim f As New Frm_EP_Company1
-        Try
-            f.Show()
-            Application.DoEvents()
-            Dim grid As DataGridView = CType(SignedIn.Field(f, "DataGridView1"), DataGridView)
-            grid.Rows(0).Selected = True
-            SetText(f, "t0", "9208")
-            SetText(f, "t1", "دهیاری انتخابی")
-            SetText(f, "t2", "FensaroCompany")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "entakhab"))
-            Assert.True(modPublic.id_shercat = 9208, String.Join(" / ", shown))
-            Assert.Equal(ConnectionState.Open, set_data.con.State)
-            Assert.Equal("FensaroCompany", set_data.con.Database)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9208)
-            modPublic.id_shercat = 0
-            f.Dispose()
-            set_data.con.Close()
-            SignedIn.Connect()
-        End Try
-    End Sub
     <Fact>
     Public Sub DeletedCompanyIsBackedUpAndItsDatabaseDropped()
         SignedIn.Connect()

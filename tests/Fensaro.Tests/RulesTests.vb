@@ -38,6 +38,7 @@ Public Class RefusalTests
         Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(vorod, "ButtonX3_Click", Nothing, EventArgs.Empty))
         Assert.Equal("", modPublic.user_name)
         Assert.Contains("کد کاربری یا رمز عبور صحیح نمی باشد", shown)
+        SignedIn.SignIn("1", "1")
     End Sub
 
     <Fact>
@@ -78,7 +79,7 @@ Public Class RefusalTests
     <Fact>
     Public Sub PasswordIsNotChangedWithoutTheRightOldOne()
         SignedIn.Connect()
-        Dim stored As String = Encrypt.EncryptText("old", "ENCRYPTION_KEY")
+        Dim stored As String = Encrypt.EncryptText("old", "alid")
         SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 903)
         SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 903, "کاربر", stored)
         Dim f As New Frm_takheir_ramze_karbar
@@ -115,12 +116,14 @@ Public Class RefusalTests
     <Fact>
     Public Sub SettingsNeedAChosenCompany()
         SignedIn.Connect()
+        Dim chosen As Integer = modPublic.id_shercat
         modPublic.id_shercat = 0
         Dim f As New Frm_tanzimat
         Try
             Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt"))
             Assert.Equal({"لطفا شرکت مورد نظر را انتخاب نمایید"}, shown.ToArray)
         Finally
+            modPublic.id_shercat = chosen
             f.Dispose()
         End Try
     End Sub
@@ -189,6 +192,7 @@ Public Class BackupBranchTests
     Public Sub PartialBackupWritesTheChosenFile()
         SignedIn.Connect()
         JobsTests.SeedCompany(9401, "جزئی", "FensaroCompany")
+        Dim chosen As Integer = modPublic.id_shercat
         modPublic.id_shercat = 9401
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "DIFF_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
         Dim main As New Frm_main
@@ -198,7 +202,7 @@ Public Class BackupBranchTests
             Assert.True(IO.File.Exists(file))
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9401)
-            modPublic.id_shercat = 0
+            modPublic.id_shercat = chosen
             main.Dispose()
             If IO.File.Exists(file) Then IO.File.Delete(file)
         End Try
@@ -211,6 +215,7 @@ Public Class BackupBranchTests
         IO.Directory.CreateDirectory(dir)
         JobsTests.SeedCompany(9402, "بستن", "FensaroCompany")
         SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=1 where id=@p1", dir, 9402)
+        Dim chosen As Integer = modPublic.id_shercat
         modPublic.id_shercat = 9402
         Dim main As New Frm_main
         Try
@@ -220,7 +225,7 @@ Public Class BackupBranchTests
             Assert.StartsWith("FullBakup_FensaroCompany_", IO.Path.GetFileName(made(0)))
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9402)
-            modPublic.id_shercat = 0
+            modPublic.id_shercat = chosen
             main.Dispose()
             IO.Directory.Delete(dir, True)
         End Try

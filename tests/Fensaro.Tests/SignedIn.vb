@@ -6,9 +6,11 @@ Imports Fensaro
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What the start leaves once the licence check has passed: the connections set_data holds, to the
-''' SQL Server stand-in (127.0.0.1) with the system database Fensaro_Sys and the company database
-''' FensaroCompany.
+''' What the start and the sign-in leave once the licence check has passed: the start's network
+''' mode (Frm_vorod.ShabakeA) on the SQL Server stand-in (127.0.0.1) with the system database
+''' Fensaro_Sys, the seeded user 1 signed in through the sign-in button, and the main window
+''' shown. A new installation has no company: the first call makes one and chooses it through the
+''' main window's companies item, as a new user does.
 ''' </summary>
 Module SignedIn
     ''' <summary>The stand-in this run talks to: SQLSTANDIN_SERVER (e.g. "127.0.0.1,14371"), else this machine.</summary>
@@ -19,32 +21,122 @@ Module SignedIn
         End Get
     End Property
 
+    ''' <summary>The program folder (bin/), where the start finds setting.ini and the parts.</summary>
+    ReadOnly Property BinFolder As String
+        Get
+            Return IO.Path.GetFullPath(IO.Path.Combine(New Uri(GetType(Frm_vorod).Assembly.CodeBase).LocalPath, "..", "..", "..", "..", "..", "bin"))
+        End Get
+    End Property
+
+    ''' <summary>The database of the company the first call makes.</summary>
+    Public Const CompanyDb As String = "TestVillage"
+    Private Started As Boolean
+
+    ''' <summary>The main window the sign-in shows (My.Forms names it Fensaro_Frm_main).</summary>
+    ReadOnly Property Main As Frm_main
+        Get
+            Return CType(SignInTests.DefaultForm("Fensaro_Frm_main"), Frm_main)
+        End Get
+    End Property
+
     Sub Connect()
-        Dim login As String = "user id=fensaro; password="
-        If set_data.con_Sys.State <> ConnectionState.Open Then
-            set_data.con_Sys.ConnectionString = "server=" & Server & "; database=Fensaro_Sys; " & login
-            set_data.con_Sys.Open()
-        End If
-        If set_data.con.State <> ConnectionState.Open Then
-            set_data.con.ConnectionString = "server=" & Server & "; database=FensaroCompany; " & login
-            set_data.con.Open()
-        End If
-        If set_data.con.Database <> "FensaroCompany" Then set_data.con.ChangeDatabase("FensaroCompany")
-        ' Choosing the company (Frm_EP_Company1.entakhab) points the upload connection at it too.
-        If set_data.conErsal.State <> ConnectionState.Open Then
-            set_data.conErsal.ConnectionString = set_data.con.ConnectionString
-            set_data.conErsal.Open()
-        End If
-        ' The start takes the server's date (Frm_vorod Load: select CURRENT_TIMESTAMP).
-        If modPublic.dRemoteDate = Nothing Then modPublic.dRemoteDate = Convert.ToDateTime(New SqlCommand("select CURRENT_TIMESTAMP", set_data.con_Sys).ExecuteScalar())
-        ' The start (Frm_vorod.Lode) reads the server from setting.ini.
-        CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod).sting1 = Server
-        ' The start's upgrade (Frm_vorod.Lode) adds this column to the system database.
-        Try
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        If Not Started Then
+            Started = True
+            ' Frm_vorod.Lode: the program folder, setting.ini (server, system database, network mode).
+            vorod.buffer = BinFolder
+            vorod.NameFensaroSys = "Fensaro_Sys"
+            vorod.GetType().GetField("s1", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(vorod, Server)
+            Invoke(vorod, "ShabakeA")
+            ' The start's upgrade (Lode) adds these columns to the system database.
+            objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[shercat] ADD [Count] [binary] (50) NOT NULL CONSTRAINT [DF_shercat_Count] DEFAULT ((0))", ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[shercat] ADD [pishfarz] [bit]  NOT NULL CONSTRAINT [DF_shercat_pishfarz] DEFAULT ((0))", ClsFunction.DataType.DataTable)
-        Catch ex As Exception
-        End Try
+            objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[User_Sys] ADD [Flag] [int]    NOT NULL CONSTRAINT [DF_User_Sys_Flag] DEFAULT ((0))", ClsFunction.DataType.DataTable)
+            modPublic.dRemoteDate = Convert.ToDateTime(New SqlCommand("select CURRENT_TIMESTAMP", set_data.con_Sys).ExecuteScalar())
+            SignIn("1", "1")
+            If modPublic.id_shercat = 0 Then
+                If IO.Directory.Exists(IO.Path.Combine(BinFolder, "Data", CompanyDb)) Then IO.Directory.Delete(IO.Path.Combine(BinFolder, "Data", CompanyDb), True)
+                Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                                  SetText(f, "t1", "دهیاری آزمایشی")
+                                                                                  SetText(f, "t2", CompanyDb)
+                                                                                  Press(Field(f, "SaveToolStripButton"))
+                                                                                  Choose(f, CompanyDb)
+                                                                              End Sub)
+            End If
+        End If
+        ' The main window's clock (Timer1) reopens the company connection the same way.
+        If set_data.con_Sys.State <> ConnectionState.Open Then set_data.con_Sys.Open()
+        If set_data.con.State <> ConnectionState.Open Then set_data.con.Open()
     End Sub
+
+    ''' <summary>Signs in with the sign-in window's code and password boxes and its button.</summary>
+    Sub SignIn(code As String, password As String)
+        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        SetText(vorod, "t1", code)
+        SetText(vorod, "t3", password)
+        Invoke(vorod, "ButtonX3_Click", Nothing, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>In the companies window, picks the company of the database from the list and chooses it (the select button).</summary>
+    Sub Choose(f As Form, db As String)
+        Dim grid As DataGridView = CType(Field(f, "DataGridView1"), DataGridView)
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(6).Value).Trim = db)
+        grid.CurrentCell = row.Cells(0)
+        row.Selected = True
+        Invoke(f, "DataGridView1_CellClick", grid, New DataGridViewCellEventArgs(0, row.Index))
+        Press(Field(f, "ToolStripButton26"))
+    End Sub
+
+    Sub SetText(f As Object, name As String, text As String)
+        CType(Field(f, name), Control).Text = text
+    End Sub
+
+    ''' <summary>Presses a menu item or button as the user does: only one the user can reach.</summary>
+    Sub Press(item As Object)
+        If TypeOf item Is ToolStripItem Then
+            Dim t As ToolStripItem = CType(item, ToolStripItem)
+            Assert.True(t.Available AndAlso t.Enabled, t.Name & " cannot be reached")
+            t.PerformClick()
+        Else
+            Dim b As Control = CType(item, Control)
+            Assert.True(b.Visible AndAlso b.Enabled, b.Name & " cannot be reached")
+            CType(b, IButtonControl).PerformClick()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Presses an item or button that opens the window T; once T shows, does with it what the user
+    ''' does (use), then closes it. Message boxes on the way are answered with answer; gives their texts.
+    ''' </summary>
+    Function Through(Of T As Form)(item As Object, use As Action(Of T), Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim failure As Exception = Nothing
+        Dim opened As Boolean = False
+        Dim opener As New Timer With {.Interval = 200}
+        AddHandler opener.Tick, Sub()
+                                    Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                    If f Is Nothing OrElse opened Then Return
+                                    opened = True
+                                    opener.Stop()
+                                    Try
+                                        If use IsNot Nothing Then use(f)
+                                    Catch ex As Exception
+                                        failure = ex
+                                    End Try
+                                    If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                End Sub
+        opener.Start()
+        Try
+            seen = Answering(answer, Sub() Press(item))
+        Finally
+            opener.Stop()
+            opener.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " / " & String.Join(" / ", seen), failure)
+        Assert.True(opened, GetType(T).Name & " did not open / " & String.Join(" / ", seen))
+        Return seen
+    End Function
+
     ''' <summary>
     ''' Runs a job as its button does, answering each message box it shows with the given answer
     ''' (as the user would); gives the texts the boxes showed.
