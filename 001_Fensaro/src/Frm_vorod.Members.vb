@@ -46,6 +46,8 @@ Partial Public Class Frm_vorod
         If set_data.DatabaseNameAnbar = "" Then set_data.DatabaseNameAnbar = "mivirel"
         modPublic.con_Anbar.Close()
         modPublic.con_Anbar.ConnectionString = "server=" & sting1 & "; database=" & set_data.DatabaseNameAnbar & " ;" & login
+        ' The central reports database that the consolidated reports (SelbeTo) read.
+        modPublic.conRAD.ConnectionString = "server=" & CentralServer & "; database=CalriRoRAD ;user id =fensaro ; password= "
         ' The company database: the default one (shercat.pishfarz), else the first.
         Dim company As DataTable = objDbfunctions.FunQry_Sys(" select * from shercat order by id ", ClsFunction.DataType.DataTable)
         If company.Rows.Count > 0 Then
