@@ -23,6 +23,7 @@ Partial Public Class Frm_tanzimatFensaro1
             set_narmafzar.SystemAV = Flag(r, "SystemAV") = "1"
             set_narmafzar.SystemPay = Flag(r, "SystemPay") = "1"
             set_narmafzar.SystemGT = Flag(r, "SystemGT") = "1"
+            set_narmafzar.SystemKh = Flag(r, "SystemKh") = "1"
             c1.Checked = set_narmafzar.system_daryaft
             set_data.DatePoshtibani = Flag(r, "TDP")
             ' saveTDG keeps the activation date's digits reversed ("1403/02/19" as "91200341").

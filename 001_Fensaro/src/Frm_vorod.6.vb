@@ -100,6 +100,7 @@ Partial Public Class Frm_vorod
                             Dim SystemD As Boolean = False
                             Dim system_pay As Boolean = False
                             Dim system_gt1 As Boolean = False
+                            Dim SystemKh As Boolean = False
 
                             Dim i As Integer = 0
                             Dim IdSal As String = ""
@@ -186,6 +187,9 @@ Partial Public Class Frm_vorod
                                 End If
                                 If dtKol.Rows(i).Item(2).ToString.Trim = "انبار و اموال" Then
                                     SystemGozareshat = True
+                                End If
+                                If dtKol.Rows(i).Item(2).ToString.Trim = "خزانه داری8" Then
+                                    SystemKh = True
                                 End If
                                 If dtKol.Rows(i).Item(2).ToString.Trim = "بودجه شهرداری" Or dtKol.Rows(i).Item(2).ToString.Trim = "مالی شورا و بودجه" Or dtKol.Rows(i).Item(2).ToString.Trim = "مالی شورا و بودجه بخش" Then
                                     Systemb = True
@@ -323,6 +327,13 @@ Partial Public Class Frm_vorod
                             SqlCommand1.CommandType = CommandType.Text
                             SqlCommand1.Parameters.AddWithValue("@SystemGT", byte_arry)
                             Try : SqlCommand1.ExecuteNonQuery()
+                            Catch ex As Exception
+                            End Try
+
+                            ' shercat.SystemKh is text, so its flag is stored as the encrypted text itself.
+                            Dim SqlCommand12 As New SqlClient.SqlCommand(" update shercat set SystemKh=@SystemKh   ", con_Sys)
+                            SqlCommand12.Parameters.AddWithValue("@SystemKh", Encryptor.EncryptText(If(SystemKh, "1", "0"), "123SystemKh"))
+                            Try : SqlCommand12.ExecuteNonQuery()
                             Catch ex As Exception
                             End Try
 
