@@ -98,6 +98,65 @@ Public Class JobsTests
         Assert.Equal(12, CInt(row.Rows(0)("SizeFont")))
     End Sub
 
+    ' The treasury opens the accounting on the chosen company once the licence lists it (shercat.SystemKh).
+    <Fact>
+    Public Sub TreasuryOpensTheAccountingOfTheChosenCompany()
+        Connect()
+        Licensed(1, "SystemKh")
+        Dim texts As New List(Of String)
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "ButtonX13"), Sub(f) texts.AddRange(f.Controls.Cast(Of Control).Select(Function(c) c.Text.Trim)), DialogResult.OK, "Form_Main_mali_a1")
+        Assert.True(texts.Contains("دهیاری آزمایشی"), String.Join(" | ", texts) & " // " & String.Join(" / ", shown))
+    End Sub
+
+    ' The consolidated reports open on the central reports database (modPublic.conRAD) for a user
+    ' given a province in the users window's village access.
+    <Fact>
+    Public Sub ConsolidatedReportsOpen()
+        Connect()
+        Licensed(1, "SystemGT")
+        Sql(set_data.con_Sys, "delete from UserD where Id=@p0", 1)
+        Sql(set_data.con_Sys, "insert into UserD (Id, Sath, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, '0', '0', '0', '0')", 1, "03")
+        ' The central system database lists the company whose reports it holds.
+        Using central As New SqlConnection("server=" & Server & "; database=CalriRoRADSys; user id=fensaro; password=")
+            central.Open()
+            Sql(central, "delete from shercat where id=@p0", 1)
+            Sql(central, "insert into shercat (id, name, database_name) values (@p0, @p1, @p2)", 1, "گزارشات تجمیعی", "CalriRoRAD")
+        End Using
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "ButtonGdeh1"), Nothing, DialogResult.OK, "SelbeTo.Frm_main")
+        Assert.True(modPublic.conRAD.State = ConnectionState.Open, String.Join(" / ", shown))
+        Assert.Equal("CalriRoRAD", modPublic.conRAD.Database)
+    End Sub
+
+    ' A village's accounting asks for the village first when the company holds none.
+    <Fact>
+    Public Sub VillageAccountingAsksForTheVillageFirst()
+        Connect()
+        Licensed(3)
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "BtnHesabDeh"), Nothing, DialogResult.OK, "Form_Tarif_Deh")
+        Assert.True(Main.Visible, String.Join(" / ", shown))
+    End Sub
+
+    ' The payroll asks once for the date the system starts from, stores it for the company and
+    ' opens the payroll on it.
+    <Fact>
+    Public Sub PayrollAsksForTheSystemDateAndOpens()
+        Connect()
+        Licensed(1, "system_payrol")
+        Sql(set_data.con_Sys, "update shercat set date_system=NULL where id=@p0", modPublic.id_shercat)
+        Dim texts As New List(Of String)
+        Dim payroll As Timer = WhenOpen("Frm_Main_payroll", texts)
+        Try
+            Dim shown As List(Of String) = Through(Of Frm_Sabt_date_system)(Field(Main, "BtnHogog"), Sub(f)
+                                                                                                     SetText(f, "t1", "14030101")
+                                                                                                     Press(Field(f, "ToolStripButton10"))
+                                                                                                 End Sub)
+            Assert.Equal("1403/01/01", SysValue("select date_system from shercat where id=@p0", modPublic.id_shercat).ToString)
+            Assert.True(texts.Contains("حقوق دستمزد"), String.Join(" | ", texts) & " // " & String.Join(" / ", shown))
+        Finally
+            payroll.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub AboutShowsTheProgramsVersion()
         Connect()
@@ -122,21 +181,6 @@ Public Class JobsTests
             Assert.False(CBool(row.Rows(0)("a4")))
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 9103)
-            f.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub SystemStartDateIsSaved()
-        SignedIn.Connect()
-        SeedCompany(9202, "تاریخ", "FensaroCompany")
-        Dim f As New Frm_Sabt_date_system With {.id_shercat = 9202}
-        Try
-            SetText(f, "t1", "14030101")
-            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Assert.Equal("1403/01/01", SysValue("select date_system from shercat where id=@p0", 9202).ToString)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9202)
             f.Dispose()
         End Try
     End Sub
@@ -237,20 +281,21 @@ Public Class JobsTests
             SignedIn.Connect()
         End Try
     End Sub
+    ' The send item for municipalities (admin only, so run as its click runs) sends the chart and a
+    ' voucher as the accounting enters it to the central reports database under the company's codes.
     <Fact>
     Public Sub AccountsAreSentToTheCentralReportsDatabase()
         SignedIn.Connect()
-        SeedCompany(9211, "ارسال", "FensaroCompany")
-        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", 9211)
+        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", modPublic.id_shercat)
         Dim co As SqlConnection = set_data.con
         SignedIn.Sql(co, "insert into sal_mali (code, name, payan, code_a, code_sh, code_b, code_da, code_dy) values (@p0, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403", "1403/12/29")
         SignedIn.Sql(co, "insert into goroh_hasab (salmali, code_g, name_g, code_h, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, '1', '0', '0', '0', '0', '0')", 9211, "دارایی")
-        SignedIn.Sql(co, "insert into sanad1 (salmali, code_s, date_s, sharh, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403/01/05", "سند ارسالی")
-        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        SignedIn.Sql(co, "insert into sanad1 (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Creator,Ersal) values (0, @p0, 1, 1, @p1, @p2, 0, 0, 0, '0', '0', '0', '0', '0', @p3, 0)", 9211, "1403/01/05", "سند ارسالی", "کاربر : مدیر سیستم")
+        SignedIn.Sql(co, "insert into sanad2 (salmali,code_s,r,mab_bad,mab_bas,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,sharh_articl,Ersal) values (@p0, 1, 1, 0, 0, 0, '0', '0', '0', '0', '0', 0, @p1, 0)", 9211, "")
         Using cen As New SqlConnection("server=" & SignedIn.Server & "; database=CalriRoRADSh; user id=fensaro; password=")
             cen.Open()
             Try
-                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() vorod.ErsalKol2FensaroSh())
+                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() Invoke(Main, "ارسالشهرداریآذربایجانشرقیToolStripMenuItem_Click", Nothing, EventArgs.Empty))
                 Assert.True(SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0", "91").Rows.Count = 1, String.Join(" / ", shown))
                 Assert.Equal("دارایی", SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0 and CodeSh=@p1 and CodeDy=@p2", "91", "92", "93").Rows(0)(0).ToString)
                 Assert.Equal("سند ارسالی", SignedIn.Sql(cen, "select sharh from sanad1 where code_a=@p0 and code_dy=@p1", "91", "93").Rows(0)(0).ToString)
@@ -260,7 +305,8 @@ Public Class JobsTests
                 SignedIn.Sql(co, "delete from sanad1 where salmali=@p0", 9211)
                 SignedIn.Sql(co, "delete from goroh_hasab where salmali=@p0", 9211)
                 SignedIn.Sql(co, "delete from sal_mali where code=@p0", 9211)
-                SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9211)
+                SignedIn.Sql(co, "delete from sanad2 where salmali=@p0", 9211)
+                SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=NULL, code_sh=NULL, code_dy=NULL where id=@p0", modPublic.id_shercat)
             End Try
         End Using
     End Sub

@@ -43,8 +43,11 @@ Module SignedIn
         Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
         If Not Started Then
             Started = True
-            ' Frm_vorod.Lode: the program folder, setting.ini (server, system database, network mode).
-            vorod.buffer = BinFolder
+            ' The program runs from its folder; Frm_vorod.Lode reads setting.ini there (server, system
+            ' database, network mode 1).
+            Environment.CurrentDirectory = BinFolder
+            vorod.buffer = Environment.CurrentDirectory
+            set_data.NoeShabake = 1
             vorod.NameFensaroSys = "Fensaro_Sys"
             vorod.GetType().GetField("s1", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(vorod, Server)
             Invoke(vorod, "ShabakeA")
@@ -67,6 +70,21 @@ Module SignedIn
         ' The main window's clock (Timer1) reopens the company connection the same way.
         If set_data.con_Sys.State <> ConnectionState.Open Then set_data.con_Sys.Open()
         If set_data.con.State <> ConnectionState.Open Then set_data.con.Open()
+    End Sub
+
+    ''' <summary>
+    ''' The products the licence data lists for this installation, stored in shercat as the start's
+    ''' update check (Frm_vorod.TestUpdate) stores the vendor's list, then read back as the start reads
+    ''' them (Frm_tanzimatFensaro1.dt_show). noeMali is the kind of accounting (3: village).
+    ''' </summary>
+    Sub Licensed(noeMali As Integer, ParamArray products() As String)
+        Dim bytes As Func(Of String, String, Byte()) = Function(v, column) System.Text.Encoding.UTF8.GetBytes(Encrypt.EncryptText(v, "123" & column))
+        Sql(set_data.con_Sys, "update shercat set system_mali_shahrdari=@p0", bytes(CStr(noeMali), "system_mali_shahrdari"))
+        For Each column As String In {"system_dabirkhane", "system_payrol", "system_daryaft", "system_daramad", "system_InfoDeh", "SystemB", "SystemAV", "SystemPay", "SystemGT"}
+            Sql(set_data.con_Sys, "update shercat set " & column & "=@p0", bytes(If(products.Contains(column), "1", "0"), column))
+        Next
+        Sql(set_data.con_Sys, "update shercat set SystemKh=@p0", Encrypt.EncryptText(If(products.Contains("SystemKh"), "1", "0"), "123SystemKh"))
+        Invoke(SignInTests.DefaultForm("Frm_tanzimatFensaro1"), "dt_show")
     End Sub
 
     ''' <summary>Signs in with the sign-in window's code and password boxes and its button.</summary>
@@ -105,16 +123,34 @@ Module SignedIn
     End Sub
 
     ''' <summary>
+    ''' Watches for a window of the type name that a job opens after another; once it shows, keeps
+    ''' the texts of its controls in texts and closes it, as the user does. Stop the watch afterwards.
+    ''' </summary>
+    Function WhenOpen(name As String, texts As List(Of String)) As Timer
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso (x.GetType().Name = name OrElse x.GetType().FullName = name))
+                                   If f Is Nothing Then Return
+                                   watch.Stop()
+                                   texts.Add(f.Text)
+                                   texts.AddRange(f.Controls.Cast(Of Control).Select(Function(c) c.Text.Trim))
+                                   f.Close()
+                               End Sub
+        watch.Start()
+        Return watch
+    End Function
+
+    ''' <summary>
     ''' Presses an item or button that opens the window T; once T shows, does with it what the user
     ''' does (use), then closes it. Message boxes on the way are answered with answer; gives their texts.
     ''' </summary>
-    Function Through(Of T As Form)(item As Object, use As Action(Of T), Optional answer As DialogResult = DialogResult.Yes) As List(Of String)
+    Function Through(Of T As Form)(item As Object, use As Action(Of T), Optional answer As DialogResult = DialogResult.Yes, Optional name As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim failure As Exception = Nothing
         Dim opened As Boolean = False
         Dim opener As New Timer With {.Interval = 200}
         AddHandler opener.Tick, Sub()
-                                    Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                    Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (name Is Nothing OrElse x.GetType().Name = name OrElse x.GetType().FullName = name))
                                     If f Is Nothing OrElse opened Then Return
                                     opened = True
                                     opener.Stop()
@@ -125,15 +161,19 @@ Module SignedIn
                                     End Try
                                     If Not f.IsDisposed AndAlso f.Visible Then f.Close()
                                 End Sub
+        ' An error a window's code leaves unhandled is shown and passed over, as a person presses Continue.
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(o, e) seen.Add("unhandled: " & e.Exception.Message)
+        AddHandler Application.ThreadException, onError
         opener.Start()
         Try
-            seen = Answering(answer, Sub() Press(item))
+            seen.AddRange(Answering(answer, Sub() Press(item)))
         Finally
             opener.Stop()
             opener.Dispose()
+            RemoveHandler Application.ThreadException, onError
         End Try
         If failure IsNot Nothing Then Throw New Exception(failure.Message & " / " & String.Join(" / ", seen), failure)
-        Assert.True(opened, GetType(T).Name & " did not open / " & String.Join(" / ", seen))
+        Assert.True(opened, If(name, GetType(T).Name) & " did not open / " & String.Join(" / ", seen))
         Return seen
     End Function
 
