@@ -68,7 +68,7 @@ Public Class MainWindowTests
         End If
         For Each q In {"delete from User_Sys where code=901", "insert into User_Sys (code, name, ramze) values (901, N'کاربر انبار', @ramze)"}
             Dim cmd As New System.Data.SqlClient.SqlCommand(q, sys)
-            cmd.Parameters.AddWithValue("@ramze", Fensaro.Encrypt.EncryptText("kohne", "ENCRYPTION_KEY"))
+            cmd.Parameters.AddWithValue("@ramze", Fensaro.Encrypt.EncryptText("kohne", "alid"))
             cmd.ExecuteNonQuery()
         Next
         Sql("delete from vorod where code=901")
