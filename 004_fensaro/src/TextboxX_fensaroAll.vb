@@ -210,16 +210,12 @@ Public Enum TypeAll
     Code
     Range
     [String]
-    Price
-    [Date]
-    Int
     Oper_Num
     عدد_ده_رقمی
     رشته_ی_کامل
     تاریخ_کامل
     تاریخ
     Str
-    Num
     متن
     عددی
     Sim
@@ -232,46 +228,32 @@ Public Enum TypeAll
     ada
     PriceInt
     txt
-    number
     Farsi
     Hame
-    DatePersian
     Text
     عدد_و_حرف
-    فقط_عدد
     عدد_حقیقی
     کد
-    Money
     Adadi
     شماره
     FreeText
     other
-    NumberNatural
     All
-    intMust
     sal
     dagige
-    time
     namad
     string_
-    Mablag
     Tarikh
     MainTextbox
     Matni
-    [integer]
-    Pool
     Inter
-    TarikhShamsi
     None
     NORMAL
     Tarikh_Shamsi
-    Shomareii_int
     Calendar_Shamsi
-    IntegerNumeric
     txt_all
     txt_num
     [Decimal]
-    NumberOnly
     AllowPersianAlphabet
     noaa
     Fasele
@@ -279,47 +261,36 @@ Public Enum TypeAll
     miladi
     fAllen_Number
     search
-    عددطبیعی
     متنی
-    Shamsi
     Adad_Manfi
-    Adad_Bedoon_Manfi
     [Char]
     Colld
     Caracter
     StringNumber
     Persian
-    Pol
     HameKarakteran
     real
     number_N
-    dte2
     Fars
     All_Charecters
     Maten
     Harf
-    onlyNumber
     L
     LookUp_F1
     Varchar
-    Numbers
     Lettter
     English
     HasAdadnevisi
     HasPishShomare
     Shenase_Meli
     Other_Char
-    NumberPositive
     Radif_Ok
     Number_Sign
     StrAdad
-    Number_int
     FloatNum
     AllChars
-    IntegerOnly
     eghtesadi
     StrType
-    MablaghPool
     Hich
     username
     Mablagh
@@ -328,8 +299,6 @@ Public Enum TypeAll
     Text1
     HesabMoin
     [Nothing]
-    YearMonthDay
-    Numeric_Onvan
     NumberFloat
     NumberAndText
     code_dore
@@ -408,6 +377,41 @@ Public Enum TypeAll
     مبلغ
     نام
     چیزی_نیست
+    ' The same mode under the names the forms give it: the forms' full Shamsi dates (MaxLength 10).
+    YearMonthDay = shamsi_date
+    [Date] = shamsi_date
+    DatePersian = shamsi_date
+    TarikhShamsi = shamsi_date
+    Shamsi = shamsi_date
+    dte2 = shamsi_date
+    time = shamsi_date
+    ' The same mode under the names the forms give it: amounts the forms read back with the commas stripped or from Tag.
+    Money = separators
+    Pol = separators
+    Pool = separators
+    Mablag = separators
+    MablaghPool = separators
+    Price = separators
+    ' The same mode under the names the forms give it: codes and whole numbers, digits only.
+    number = NumericBaSefr
+    Numeric_Onvan = NumericBaSefr
+    Num = NumericBaSefr
+    Int = NumericBaSefr
+    [integer] = NumericBaSefr
+    IntegerOnly = NumericBaSefr
+    IntegerNumeric = NumericBaSefr
+    Number_int = NumericBaSefr
+    NumberOnly = NumericBaSefr
+    onlyNumber = NumericBaSefr
+    Numbers = NumericBaSefr
+    فقط_عدد = NumericBaSefr
+    Shomareii_int = NumericBaSefr
+    intMust = NumericBaSefr
+    ' The same mode under the names the forms give it: natural numbers, digits with no leading zero.
+    NumberNatural = Numeric
+    NumberPositive = Numeric
+    عددطبیعی = Numeric
+    Adad_Bedoon_Manfi = Numeric
 End Enum
 
 Public Enum NoeEjbariAll

@@ -72,4 +72,19 @@ Public Class TextboxX_fensaroAllTests
         Assert.True(p.PressKeeps("a"c))
     End Sub
 
+    ' The forms set the modes under other names of TypeAll; each name acts as the mode it stands for.
+    <Fact>
+    Public Sub FormsNamesOfTheModesActAsTheModes()
+        Dim code As New Box With {.TypeAll = TypeAll.number}
+        Assert.False(code.PressKeeps("a"c))
+        Assert.True(code.PressKeeps("0"c))
+        Dim signIn As New Box With {.TypeAll = TypeAll.Numeric_Onvan}
+        Assert.False(signIn.PressKeeps("x"c))
+        Dim amount As New Box With {.TypeAll = TypeAll.Money}
+        amount.Text = "2500000"
+        Assert.Equal("2,500,000", amount.Text)
+        Dim day As New Box With {.TypeAll = TypeAll.YearMonthDay}
+        day.Text = "14030101"
+        Assert.Equal("1403/01/01", day.Text)
+    End Sub
 End Class
