@@ -136,6 +136,15 @@ Public Class JobsTests
         Assert.True(Main.Visible, String.Join(" / ", shown))
     End Sub
 
+    ' The village information (Bravara) also asks for the village first when the company holds none.
+    <Fact>
+    Public Sub VillageInformationAsksForTheVillageFirst()
+        Connect()
+        Licensed(3, "system_InfoDeh")
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "BtnModiriatDeh"), Nothing, DialogResult.OK, "Form_Tarif_Deh")
+        Assert.True(Main.Visible, String.Join(" / ", shown))
+    End Sub
+
     ' The payroll asks once for the date the system starts from, stores it for the company and
     ' opens the payroll on it.
     <Fact>
