@@ -166,6 +166,43 @@ Public Class JobsTests
         End Try
     End Sub
 
+    ' The village portal item (admin only, so run as its click runs) sends this year's vouchers of
+    ' the village to the central reports database, with no accounting window opened before.
+    <Fact>
+    Public Sub VillageVouchersAreSentToTheCentralReportsDatabase()
+        Connect()
+        Licensed(3)
+        Dim year As String = Mid(MiladiToShamsi.tabdil(modPublic.dRemoteDate.Year, modPublic.dRemoteDate.Month, modPublic.dRemoteDate.Day), 1, 4)
+        Dim co As SqlConnection = set_data.con
+        ' The village as its definition window registers it, its fiscal year and a voucher.
+        For Each q As String In {"insert into astan (code_a, name_a) values ('03', N'آذربایجان شرقی')",
+                                 "insert into shahrastan (code_a, code_sh, name_sh) values ('03', '01', N'تبریز')",
+                                 "insert into bakhsh (code_a, code_sh, code_b, name_b) values ('03', '01', '01', N'مرکزی')",
+                                 "insert into dahastan (code_a, code_sh, code_b, code_da, name_da) values ('03', '01', '01', '01', N'دهستان')",
+                                 "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, sabt) values ('03', '01', '01', '01', '07', N'روستا', '1')"}
+            Sql(co, q)
+        Next
+        Sql(co, "insert into sal_mali (code, name, shoro, payan, code_a, code_sh, code_b, code_da, code_dy) values (9301, @p0, @p1, @p2, '03', '01', '01', '01', '07')", year, year & "/01/01", year & "/12/29")
+        Sql(co, "insert into sanad1 (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Creator,Ersal) values (0, 9301, 1, 1, @p0, @p1, 0, 0, 0, '03', '01', '01', '01', '07', @p2, 0)", year & "/01/05", "سند روستا", "کاربر : مدیر سیستم")
+        Using cen As New SqlConnection("server=" & Server & "; database=CalriRoRAD; user id=fensaro; password=")
+            cen.Open()
+            Try
+                Dim shown As List(Of String) = Answering(DialogResult.Yes, Sub() Invoke(Main, "ارسالبهسامانهدهیاریToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+                Dim sent As DataTable = Sql(cen, "select sharh, salmali from sanad1 where code_a=@p0 and code_dy=@p1", "03", "07")
+                Assert.True(sent.Rows.Count = 1, String.Join(" / ", shown))
+                Assert.Equal("سند روستا", sent.Rows(0)("sharh").ToString)
+                Assert.Equal(CInt(year), CInt(sent.Rows(0)("salmali")))
+            Finally
+                Sql(cen, "delete from sanad1 where code_a=@p0", "03")
+                For Each t As String In {"astan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
+                    Sql(co, "delete from " & t & " where code_a='03'")
+                Next
+                Sql(co, "delete from sanad1 where salmali=9301")
+                Sql(co, "delete from sal_mali where code=9301")
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AboutShowsTheProgramsVersion()
         Connect()
