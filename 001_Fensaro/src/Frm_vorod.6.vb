@@ -100,6 +100,7 @@ Partial Public Class Frm_vorod
                             Dim SystemD As Boolean = False
                             Dim system_pay As Boolean = False
                             Dim system_gt1 As Boolean = False
+                            Dim SystemKh As Boolean = False
 
                             Dim i As Integer = 0
                             Dim IdSal As String = ""
@@ -186,6 +187,9 @@ Partial Public Class Frm_vorod
                                 End If
                                 If dtKol.Rows(i).Item(2).ToString.Trim = "انبار و اموال" Then
                                     SystemGozareshat = True
+                                End If
+                                If dtKol.Rows(i).Item(2).ToString.Trim = "خزانه داری8" Then
+                                    SystemKh = True
                                 End If
                                 If dtKol.Rows(i).Item(2).ToString.Trim = "بودجه شهرداری" Or dtKol.Rows(i).Item(2).ToString.Trim = "مالی شورا و بودجه" Or dtKol.Rows(i).Item(2).ToString.Trim = "مالی شورا و بودجه بخش" Then
                                     Systemb = True
@@ -326,6 +330,13 @@ Partial Public Class Frm_vorod
                             Catch ex As Exception
                             End Try
 
+                            ' shercat.SystemKh is text, so its flag is stored as the encrypted text itself.
+                            Dim SqlCommand12 As New SqlClient.SqlCommand(" update shercat set SystemKh=@SystemKh   ", con_Sys)
+                            SqlCommand12.Parameters.AddWithValue("@SystemKh", Encryptor.EncryptText(If(SystemKh, "1", "0"), "123SystemKh"))
+                            Try : SqlCommand12.ExecuteNonQuery()
+                            Catch ex As Exception
+                            End Try
+
 
                             ' The user count is taken from the first product row only.
                             byte_arry = System.Text.Encoding.UTF8.GetBytes(Encryptor.EncryptText(dtKol.Rows(0).Item("TedadKarbar").ToString.Trim, "123Countk"))
@@ -392,7 +403,7 @@ Partial Public Class Frm_vorod
         Me.Dispose()
     End Sub
 
-    Private Sub Frm_vorod_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Frm_vorod_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
 
     End Sub
 
@@ -479,15 +490,15 @@ Partial Public Class Frm_vorod
 
     End Sub
 
-    Private Sub Frm_vorod_LocationChanged(sender As Object, e As EventArgs)
+    Private Sub Frm_vorod_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
 
     End Sub
 
-    Private Sub Frm_vorod_MenuComplete(sender As Object, e As EventArgs)
+    Private Sub Frm_vorod_MenuComplete(sender As Object, e As EventArgs) Handles Me.MenuComplete
 
     End Sub
 
-    Private Sub Frm_vorod_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Frm_vorod_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
     End Sub
 
@@ -505,7 +516,7 @@ Partial Public Class Frm_vorod
         t1.Focus()
     End Sub
 
-    Private Sub ReflectionLabel1_Click(sender As Object, e As EventArgs)
+    Private Sub ReflectionLabel1_Click(sender As Object, e As EventArgs) Handles ReflectionLabel1.Click
 
     End Sub
 
