@@ -347,8 +347,8 @@ Partial Public Class Form_Main_mali_a1
         A.Dispose()
     End Sub
 
-    ' "مدیریت سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
-    Private Sub ایجادسالمالیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ایجادسالمالیToolStripMenuItem.Click
+    ' "مدیریت سال مالی" and "انتخاب سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
+    Private Sub ایجادسالمالیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ایجادسالمالیToolStripMenuItem.Click, انتخابسالمالیToolStripMenuItem.Click
         If set_data.TestShow("اطلاعات پایه", "مدیریت سال مالی") = False Then Exit Sub
         set_data.LodeSalmali()
     End Sub

@@ -836,6 +836,7 @@ Partial Public Class Form_salmali
                 set_data.code_b = Trim(r("code_b").ToString)
                 set_data.code_da = Trim(r("code_da").ToString)
                 set_data.code_dy = Trim(r("code_dy").ToString)
+                code_a = set_data.code_a : code_sh = set_data.code_sh : code_b = set_data.code_b : code_da = set_data.code_da : code_dy = set_data.code_dy
                 TextBoxX1.Text = max_code()
                 Try
                     sabt()
@@ -845,6 +846,7 @@ Partial Public Class Form_salmali
         Finally
             alldeh = False
             set_data.code_a = a : set_data.code_sh = sh : set_data.code_b = b : set_data.code_da = da : set_data.code_dy = dy
+            code_a = a : code_sh = sh : code_b = b : code_da = da : code_dy = dy
         End Try
         db_show()
         new1()

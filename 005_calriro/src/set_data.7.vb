@@ -154,6 +154,9 @@ Partial Public Class set_data
 
         End Try
         SFrm_salmali = New Form_salmali
+        ' The organisation whose years it lists and saves: the one the module is open on, which
+        ' every caller has just set here and on the form it disposed.
+        SFrm_salmali.code_a = code_a : SFrm_salmali.code_sh = code_sh : SFrm_salmali.code_b = code_b : SFrm_salmali.code_da = code_da : SFrm_salmali.code_dy = code_dy
         Try
 
             ' ShowDialog blocks until the form closes. Any exception raised while it is shown is

@@ -1,0 +1,84 @@
+Imports System.Reflection
+Imports calriro
+
+''' <summary>
+''' The accounting window as Fensaro opens it after the sign-in (SignedIn), on a fiscal year of
+''' the test organisation that starts in the current Shamsi year (the year the window chooses at
+''' its start), and a person clicking its items and working in the windows they open.
+''' </summary>
+Module Driving
+    Function MainWindow() As Form_Main_mali_a1
+        Exec("delete from sal_mali where code_dy='0' and (code=@y or substring(shoro,1,4)=@s)", args:={"@y", Year, "@s", CStr(ThisShamsiYear)})
+        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال جاری',@s,@p,'0','0','0','0','0')", args:={"@y", Year, "@s", ThisShamsiYear & "/01/01", "@p", ThisShamsiYear & "/12/29"})
+        Exec("delete from FrmFlag where CodeKarbar=1", sys:=True)
+        Dim f As New Form_Main_mali_a1
+        f.Tag = Fensaro.set_data.con.ConnectionString
+        AnsweringYes(Sub() Showing(f))
+        Return f
+    End Function
+
+    ''' <summary>Closes the window and gives the tests back the year SignedIn chose; the window's year goes.</summary>
+    Sub Leave(f As Form)
+        f.Close()
+        f.Dispose()
+        Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
+        set_data.id_salmali = Year
+        set_data.salmali = Sal
+    End Sub
+
+    ''' <summary>A menu or side-bar item of a window, by its name.</summary>
+    Function Item(f As Form, name As String) As Object
+        Return f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f)
+    End Function
+
+    Sub Click(item As Object)
+        If TypeOf item Is ToolStripItem Then CType(item, ToolStripItem).PerformClick() Else item.GetType().GetMethod("RaiseClick", Type.EmptyTypes).Invoke(item, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the item; once the window named opens, runs the person's steps in it and closes it.
+    ''' Every other window that waits for an answer on the way (messages, questions) is answered
+    ''' Yes, by a timer of its own: Mono fires no timer again while its own Tick runs. Returns the
+    ''' messages seen; fails when the window never opened.
+    ''' </summary>
+    Function Working(item As Object, window As String, steps As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim opened As Boolean
+        Dim failed As Exception = Nothing
+        Dim answering As New Timer With {.Interval = 150}
+        AddHandler answering.Tick,
+            Sub(s, e)
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> window AndAlso Not TypeOf x Is Form_Main_mali_a1).ToList()
+                    Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                    seen.Add(f.GetType().Name & ":" & If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                    f.DialogResult = DialogResult.Yes
+                Next
+            End Sub
+        Dim stepping As New Timer With {.Interval = 150}
+        AddHandler stepping.Tick,
+            Sub(s, e)
+                Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = window)
+                If f Is Nothing Then Return
+                stepping.Stop()
+                opened = True
+                Try
+                    steps(f)
+                Catch ex As Exception
+                    failed = ex
+                Finally
+                    f.Close()
+                End Try
+            End Sub
+        answering.Start()
+        stepping.Start()
+        Try
+            Click(item)
+        Finally
+            answering.Stop()
+            stepping.Stop()
+        End Try
+        If failed IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failed).Throw()
+        Assert.True(opened, window & " did not open: " & String.Join(" / ", seen))
+        Return seen
+    End Function
+End Module
