@@ -64,6 +64,10 @@ Public Class Form_tarif_hasab_Bank1
         flow.Controls.Add(c1)
         c2 = New ComboBox
         c2.Name = "c2"
+        ' The kind of account (moshakhasat_bank.noe_hasab) and the deposit-slip print format
+        ' (format_chap_chek: 0 none, 1-4 the formats Form_Kh_Nagd prints), both by position.
+        c1.Items.AddRange(New Object() {"جاری", "پس انداز", "سپرده"})
+        c2.Items.AddRange(New Object() {"بدون فرمت", "فرمت 1", "فرمت 2", "فرمت 3", "فرمت 4"})
         flow.Controls.Add(c2)
         ch1 = New CheckBox
         ch1.Name = "ch1"
