@@ -64,7 +64,10 @@ Partial Public Class Form_Main_mali_a1
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         Else
-            Form_Tarife_Shenavar.ShowDialog()
+            ' The floating accounts are the related-account groups (groh_vabaste, zirgroh_vabaste),
+            ' which Form_tarif_hasab_Vabaste defines; Form_Tarife_Shenavar is its older layout.
+            Form_tarif_hasab_Vabaste.sal = set_data.id_salmali
+            Form_tarif_hasab_Vabaste.ShowDialog()
         End If
     End Sub
 

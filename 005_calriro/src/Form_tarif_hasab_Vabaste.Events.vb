@@ -3,6 +3,21 @@ Option Compare Text
 Partial Public Class Form_tarif_hasab_Vabaste
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' On opening: the organisation's fiscal years (dt1), in each of which sabt1 and sabt2 write a
+    ''' group or sub-group, and the groups of the open year.
+    ''' </summary>
+    Private Sub Form_tarif_hasab_Vabaste_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim cmd As New System.Data.SqlClient.SqlCommand("select code from sal_mali where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+        dt1 = Fill(cmd)
+        db_m_show()
+    End Sub
+
     ''' <summary>The group row entered in DataGridView1 goes into the edit fields, as the sub-level grids do.</summary>
     Private Sub DataGridView1_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         Try

@@ -26,4 +26,36 @@ Public Class ChartTests
             Leave(main)
         End Try
     End Sub
+    ' With cost centres turned on in the settings, "تعریف مراکز هزینه" opens the related accounts
+    ' on the year's groups; double clicking a group and typing a sub-group saves it under that
+    ' group in the organisation's years.
+    <Fact>
+    Public Sub RelatedSubGroupIsSavedUnderItsGroup()
+        Dim main = MainWindow()
+        Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1", Sub(f) If Not Ctl(Of CheckBox)(f, "c1").Checked Then Raise(Ctl(Of Control)(f, "c1"), "OnClick", EventArgs.Empty))
+        Leave(main)
+        main = MainWindow()
+        Try
+            Exec("delete from groh_vabaste where code_m=71 and code_dy='0'; delete from zirgroh_vabaste where code_groh=71 and code_dy='0'")
+            Exec("insert into groh_vabaste (salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,71,N'پیمانکاران','',0,'0','0','0','0','0')", args:={"@y", Year})
+            Dim groups As New List(Of String)
+            Dim seen = Working(Item(main, "تعریفمراکزهزینهToolStripMenuItem"), "Form_tarif_hasab_Vabaste",
+                               Sub(f)
+                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   groups.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & ":" & Trim(r.Cells(1).Value & ""))))
+                                   Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(0).Value & "") = 71)
+                                   grid.CurrentCell = row.Cells(0)
+                                   Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row.Index))
+                                   Ctl(Of Control)(f, "TextBox1").Text = "3"
+                                   Ctl(Of Control)(f, "TextBox2").Text = "پیمانکار آزمون"
+                                   Click(Item(f, "SaveToolStripButton"))
+                               End Sub)
+            Assert.Contains("71:پیمانکاران", groups)
+            Dim saved = Query("select salmali,name_m from zirgroh_vabaste where code_groh=71 and code_m=3 and code_dy='0'")
+            Assert.True(saved.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({CStr(Year), "پیمانکار آزمون"}, saved.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        Finally
+            Leave(main)
+        End Try
+    End Sub
 End Class

@@ -10,6 +10,8 @@ Module Driving
     Function MainWindow() As Form_Main_mali_a1
         Exec("delete from sal_mali where code_dy='0' and (code=@y or substring(shoro,1,4)=@s)", args:={"@y", Year, "@s", CStr(ThisShamsiYear)})
         Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال جاری',@s,@p,'0','0','0','0','0')", args:={"@y", Year, "@s", ThisShamsiYear & "/01/01", "@p", ThisShamsiYear & "/12/29"})
+        ' The year's settings row, which the fiscal-year window makes with the year.
+        If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,NMVariz,code_a,code_sh,code_b,code_da,code_dy) values (0,0,0,'0','0','0','0','0')")
         Exec("delete from FrmFlag where CodeKarbar=1", sys:=True)
         Dim f As New Form_Main_mali_a1
         f.Tag = Fensaro.set_data.con.ConnectionString
@@ -33,6 +35,11 @@ Module Driving
 
     Sub Click(item As Object)
         If TypeOf item Is ToolStripItem Then CType(item, ToolStripItem).PerformClick() Else item.GetType().GetMethod("RaiseClick", Type.EmptyTypes).Invoke(item, Nothing)
+    End Sub
+
+    ''' <summary>Raises a control's event as the person's mouse or keys do (its On... method).</summary>
+    Sub Raise(c As Control, method As String, args As EventArgs)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {args.GetType()}, Nothing).Invoke(c, {args})
     End Sub
 
     ''' <summary>
