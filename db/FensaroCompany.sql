@@ -1308,32 +1308,6 @@ CREATE TABLE [dbo].[H_Table_Parvane7] (
 )
 GO
 
-CREATE TABLE [dbo].[hasab_kol] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [salmali] int NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [code] numeric(18, 0) NULL,
-    [noe_vabaste] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [name_g] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[kol_hasab] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -4142,7 +4116,7 @@ CREATE TABLE [dbo].[samat] (
     [formatDarkhastKharid] int NULL DEFAULT ((0)),
     [copysharhkoliSoratrize] bit NULL DEFAULT ((0)),
     [NoeTayedChek] int NULL DEFAULT ((0)),
-    [NMVariz] nvarchar(50) NULL,
+    [NMVariz] nvarchar(50) NULL DEFAULT ((0)),
     [SabtSanadN] int NULL DEFAULT ((0)),
     [copyradifchek] bit NULL DEFAULT ((0)),
     [AdamSabtSanadBaKhali] int NULL DEFAULT ((0)),
@@ -6343,6 +6317,19 @@ FROM dbo.tafsili_hasab2 AS t2
      LEFT OUTER JOIN dbo.moein_hasab AS m ON m.salmali = t2.salmali AND m.code_g = t2.code_g AND m.code_k = t2.code_k AND m.code_m = t2.code_m AND m.code_a = t2.code_a AND m.code_sh = t2.code_sh AND m.code_b = t2.code_b AND m.code_da = t2.code_da AND m.code_dy = t2.code_dy
      LEFT OUTER JOIN dbo.tafsili_hasab AS t ON t.salmali = t2.salmali AND t.code_g = t2.code_g AND t.code_k = t2.code_k AND t.code_m = t2.code_m
         AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
+GO
+
+-- Every account of the chart at each level (the voucher lines' code lookup, the account pickers):
+-- its own code and name, its general and subsidiary accounts and group as serch_hasab gives them,
+-- and whether it takes related accounts (noe_vabaste). name, id and code are the warehouse's
+-- account columns (its own database) and stay empty here.
+CREATE VIEW [dbo].[hasab_kol] AS
+SELECT s.code_g, s.code_k, s.code_m, s.code_t, s.code_h, s.name_h, s.salmali, s.code_t2, s.code_a, s.code_sh, s.code_b, s.code_da, s.code_dy,
+       CAST(NULL AS nvarchar(200)) AS name, CAST(NULL AS int) AS id, CAST(NULL AS numeric(18, 0)) AS code,
+       (SELECT TOP (1) c.noe_vabaste FROM dbo.code_hasab AS c WHERE c.salmali = s.salmali AND c.code_g = s.code_g AND c.code_k = s.code_k AND c.code_m = s.code_m
+           AND c.code_t = s.code_t AND c.code_t2 = s.code_t2 AND c.code_a = s.code_a AND c.code_sh = s.code_sh AND c.code_b = s.code_b AND c.code_da = s.code_da AND c.code_dy = s.code_dy) AS noe_vabaste,
+       s.code_hm, s.name_m, s.code_hk, s.name_k, s.name_g
+FROM dbo.serch_hasab AS s
 GO
 
 -- Revenue and expense budget amounts per account with the account names, one shape for both

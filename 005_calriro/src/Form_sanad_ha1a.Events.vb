@@ -484,4 +484,50 @@ Partial Public Class Form_sanad_ha1a
         print_SanadHazine(False)
     End Sub
 
+    ''' <summary>
+    ''' After a cell of a line is edited, as in Form_sanad_ha1Del: an account code typed in cell 1 is
+    ''' looked up in the year's chart (hasab_kol); one account puts its codes into the hidden cells
+    ''' 8-11 and 16 and its name into cell 3, several open the account picker on that code (which
+    ''' saves the line it fills), none is refused. The line is then saved (sabt2) and an amount
+    ''' updates the voucher's totals.
+    ''' </summary>
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        If e.ColumnIndex = 1 Then
+            Dim code_h As String = Trim(DataGridView1.CurrentRow.Cells(1).Value & "")
+            Dim dt As DataTable = SanadTable("select code_g,code_k,code_m,code_t,code_t2,name_h from hasab_kol where " & ShartCodeHesab & " code_h=@code_h and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@code_h", code_h)
+            If dt.Rows.Count <> 1 Then
+                DataGridView1.CurrentRow.Cells(1).Value = ""
+                If dt.Rows.Count < 1 Then
+                    Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Else
+                    s3 = " and code_h='" & Replace(code_h, "'", "''") & "'"
+                    Form_entakhab_hasab_asli.ShowDialog()
+                    s3 = ""
+                End If
+                Exit Sub
+            End If
+            For c As Integer = 0 To 3
+                DataGridView1.CurrentRow.Cells(8 + c).Value = dt.Rows(0)(c)
+            Next
+            DataGridView1.CurrentRow.Cells(16).Value = dt.Rows(0)("code_t2")
+            DataGridView1.CurrentRow.Cells(3).Value = Trim(dt.Rows(0)("name_h").ToString)
+        End If
+        sabt2()
+        ' An amount changes the voucher's debit, credit and difference totals (sum_sanad there).
+        If e.ColumnIndex = 5 Or e.ColumnIndex = 6 Then
+            Dim bd As Decimal = 0, bs As Decimal = 0
+            For Each r As DataGridViewRow In DataGridView1.Rows
+                bd += Val(r.Cells(5).Value & "")
+                bs += Val(r.Cells(6).Value & "")
+            Next
+            TextBox5.Text = bd
+            TextBox4.Text = bs
+            TextBox11.Text = bd - bs
+        End If
+    End Sub
+
+    ''' <summary>F1 on a line opens the account picker, which fills the line's account (Form_entakhab_hasab_asli's branch for this form).</summary>
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode = Keys.F1 Then Form_entakhab_hasab_asli.ShowDialog()
+    End Sub
 End Class

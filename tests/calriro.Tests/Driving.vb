@@ -11,7 +11,7 @@ Module Driving
         Exec("delete from sal_mali where code_dy='0' and (code=@y or substring(shoro,1,4)=@s)", args:={"@y", Year, "@s", CStr(ThisShamsiYear)})
         Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال جاری',@s,@p,'0','0','0','0','0')", args:={"@y", Year, "@s", ThisShamsiYear & "/01/01", "@p", ThisShamsiYear & "/12/29"})
         ' The year's settings row, which the fiscal-year window makes with the year.
-        If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,NMVariz,code_a,code_sh,code_b,code_da,code_dy) values (0,0,0,'0','0','0','0','0')")
+        If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
         Exec("delete from FrmFlag where CodeKarbar=1", sys:=True)
         Dim f As New Form_Main_mali_a1
         f.Tag = Fensaro.set_data.con.ConnectionString
