@@ -435,6 +435,23 @@ Public Class Form_bastan_hasabDeh
                     Pmsgbox.ShowMessage(1, "لطفا مقادیر پیش فرض را انتخاب  نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
+                ' With every default account chosen, the result is posted against the first of them
+                ' (r order), as the village's query above gives it.
+                Dim cmd As New SqlClient.SqlCommand("select * from pish_farz where salmali=@salmali and code_h<>'' and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by r", ClsFunction.setcon())
+                cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
+                cmd.Parameters.AddWithValue("@code_a", code_a)
+                cmd.Parameters.AddWithValue("@code_sh", code_sh)
+                cmd.Parameters.AddWithValue("@code_b", code_b)
+                cmd.Parameters.AddWithValue("@code_da", code_da)
+                cmd.Parameters.AddWithValue("@code_dy", code_dy)
+                dt2 = New DataTable
+                Using da As New SqlClient.SqlDataAdapter(cmd)
+                    da.Fill(dt2)
+                End Using
+                If dt2.Rows.Count < 1 Then
+                    Pmsgbox.ShowMessage(1, "لطفا مقادیر پیش فرض را انتخاب  نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
             End If
             ' Articles with no code_mh get their group and subgroup reset to 0 before the balances
             ' are read.
