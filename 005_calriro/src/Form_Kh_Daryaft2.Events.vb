@@ -14,4 +14,17 @@ Partial Public Class Form_Kh_Daryaft2
         printsotodeh2_1()
     End Sub
 
+    ''' <summary>
+    ''' F1 in the payer box (t5) or the income box (t9), "انتخاب با F1": the account picker, which
+    ''' fills the box with the account's code, name and levels and saves the header
+    ''' (Form_entakhab_hasab_asli, noe 1 and 2), as Form_Kh_Pardakht1's payer box opens it; not once
+    ''' the receipt has its voucher (t4).
+    ''' </summary>
+    Private Sub t5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyUp, t9.KeyUp
+        If e.KeyCode <> Keys.F1 Or Val(t4.Text) <> 0 Then Exit Sub
+        Form_sanad_ha1a.s3 = ""
+        Form_entakhab_hasab_asli.noe = If(sender Is t5, 1, 2)
+        Form_entakhab_hasab_asli.ShowDialog()
+        Form_entakhab_hasab_asli.noe = 0
+    End Sub
 End Class

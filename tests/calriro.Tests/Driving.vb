@@ -43,19 +43,32 @@ Module Driving
     End Sub
 
     ''' <summary>
-    ''' Clicks the item; once the window named opens, runs the person's steps in it and closes it.
+    ''' Clicks the item (or does what opens the window); once the window named opens, runs the person's steps in it and closes it.
     ''' Every other window that waits for an answer on the way (messages, questions) is answered
     ''' Yes, by a timer of its own: Mono fires no timer again while its own Tick runs. Returns the
     ''' messages seen; fails when the window never opened.
     ''' </summary>
     Function Working(item As Object, window As String, steps As Action(Of Form)) As List(Of String)
+        WorkedIn.Add(window)
+        Try
+            Return Work(item, window, steps)
+        Finally
+            WorkedIn.Remove(window)
+        End Try
+    End Function
+
+    ' The windows being worked in (a window opened from another's steps is worked in while that
+    ' one waits); the others that wait for an answer are answered.
+    Private ReadOnly WorkedIn As New List(Of String)
+
+    Private Function Work(item As Object, window As String, steps As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
         Dim opened As Boolean
         Dim failed As Exception = Nothing
         Dim answering As New Timer With {.Interval = 150}
         AddHandler answering.Tick,
             Sub(s, e)
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> window AndAlso Not TypeOf x Is Form_Main_mali_a1).ToList()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not WorkedIn.Contains(x.GetType().Name) AndAlso Not TypeOf x Is Form_Main_mali_a1).ToList()
                     Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                     seen.Add(f.GetType().Name & ":" & If(text IsNot Nothing, CStr(text.GetValue(f)), String.Join("|", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
                     f.DialogResult = DialogResult.Yes
@@ -79,7 +92,7 @@ Module Driving
         answering.Start()
         stepping.Start()
         Try
-            Click(item)
+            If TypeOf item Is Action Then CType(item, Action)() Else Click(item)
         Finally
             answering.Stop()
             stepping.Stop()

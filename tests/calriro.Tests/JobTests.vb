@@ -247,34 +247,50 @@ Public Class JobTests
         Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
     End Sub
 
-    ' A cash receipt is saved by Save (sabt): the header the cash amount made (daryaft1) gets the
-    ' payer and income accounts chosen after it.
+    ' A cash receipt through "دریافت" is saved by Save (sabt): the header the cash amount made
+    ' (daryaft1) gets the payer and income accounts chosen in the account picker (F1 in t5, t9).
     <Fact>
     Public Sub CashReceiptIsSaved()
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
-        Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (@y,N'سال آزمایش','1403/01/01','1403/12/29','0','0','0','0','0')", args:={"@y", Year})
-        Dim f As New Form_Kh_Daryaft2
+        ' The receipts system of the product, which Fensaro's sign-in hands on.
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
         Try
-            AnsweringYes(Sub() Showing(f))
-            For Each kv In {({"t2", "1403/02/01"}), ({"t15", "اجاره"}), ({"t17", "250000"}), ({"t13", "250000"})}
-                Ctl(Of Control)(f, kv(0)).Text = kv(1)
-            Next
-            Ctl(Of CheckBox)(f, "ch1").Checked = True
-            Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
-            For Each kv In {({"t5", "301001"}), ({"t6", "بستانکاران"}), ({"t9", "101001"}), ({"t10", "صندوق"}), ({"t12", "صندوق"}), ({"t13", "250000"})}
-                Ctl(Of Control)(f, kv(0)).Text = kv(1)
-            Next
-            SetMember(f, "code_g_daryaftkonande", 3)
-            SetMember(f, "code_g_daramad", 1)
-            Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+            SeedChart()
+            Dim g As Integer = modPublic.CodeGDaramad
+            Exec("delete from kol_hasab where salmali=@y and code_g=@g and code_k=1 and code_dy='0'; delete from moein_hasab where salmali=@y and code_g=@g and code_k=1 and code_m=1 and code_dy='0'", args:={"@y", Year, "@g", g})
+            Exec("insert into kol_hasab (salmali,code_g,code_k,name_k,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,1,N'درآمدها',@h,'0','0','0','0','0')", args:={"@y", Year, "@g", g, "@h", g & "01"})
+            Exec("insert into moein_hasab (salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,1,1,N'اجاره',@h,'0','0','0','0','0')", args:={"@y", Year, "@g", g, "@h", g & "01001"})
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   For Each kv In {({"t2", set_data.date_roze}), ({"t15", "اجاره"}), ({"t17", "250000"}), ({"t13", "250000"})}
+                                       Ctl(Of Control)(f, kv(0)).Text = kv(1)
+                                   Next
+                                   Ctl(Of CheckBox)(f, "ch1").Checked = True
+                                   Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                                   Picking(f, "t5", "301001")
+                                   Picking(f, "t9", g & "01001")
+                                   Click(Item(f, "SaveToolStripButton"))
+                               End Sub)
             Dim row = Query("select mablag_nagd,code_g_daryaftkonande,code_g_daramad,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
             Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
-            Assert.Equal({"250000", "3", "1", "اجاره"}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            Assert.Equal({"250000", "3", CStr(g), "اجاره"}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
         Finally
-            f.Close()
-            f.Dispose()
+            set_narmafzar.system_daryaft = False
+            Leave(main)
         End Try
+    End Sub
+
+    ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
+    Private Sub Picking(f As Form, box As String, code_h As String)
+        Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
+                Sub(p)
+                    Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
+                    Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = code_h)
+                    Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(0, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+                    grid.CurrentCell = row.Cells(0)
+                    Click(Item(p, "ToolStripButton1"))
+                End Sub)
     End Sub
 
     ' --- books and reports ---

@@ -59,8 +59,9 @@ Module SignedIn
         Dim pc As New PersianCalendar
         set_data.date_roze = pc.GetYear(Date.Now) & "/" & pc.GetMonth(Date.Now).ToString("00") & "/" & pc.GetDayOfMonth(Date.Now).ToString("00")
         Exec("delete from Vorod_mali where code=1", sys:=True)
-        Dim cols As String = String.Join(",", Enumerable.Range(1, 36).Select(Function(i) "a" & i))
-        Exec("insert into Vorod_mali (code,name,ramze," & cols & ") values (1,N'test',@r," & String.Join(",", Enumerable.Repeat("1", 36)) & ")", sys:=True, args:={"@r", set_data.ramz})
+        ' A user with every right: each column of the row beside the user's code, name and password.
+        Dim cols = Query("select * from Vorod_mali where 1=0", sys:=True).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).Where(Function(c) Not {"code", "name", "ramze"}.Contains(c)).ToList()
+        Exec("insert into Vorod_mali (code,name,ramze," & String.Join(",", cols) & ") values (1,N'test',@r," & String.Join(",", cols.Select(Function(c) "1")) & ")", sys:=True, args:={"@r", set_data.ramz})
         set_data.dtab = Query("select * from Vorod_mali where code=1", sys:=True)
         fensaro.GridBinding.Install()
     End Sub
