@@ -413,4 +413,9 @@ Partial Public Class Form_Main_mali_a1
         Form_salmali.updatebodje(CStr(set_data.salmali), CStr(set_data.id_salmali), 0)
     End Sub
 
+    ' "بازیابی نسخه پشتیبان": Frm_Restore, as the village management (Form_Tarif_Deh) opens it.
+    Private Sub بازیابینسخهپشتیبانToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles بازیابینسخهپشتیبانToolStripMenuItem.Click
+        Frm_Restore.ShowDialog()
+    End Sub
+
 End Class

@@ -71,7 +71,7 @@ Partial Public Class Form_ٍErsal
         End Try
 
     End Sub
-    Private Sub Form_ٍErsal_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_ٍErsal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "                         ارسال اطلاعات  سال " & salmali
         If code = 110 Then
         Else
@@ -79,7 +79,7 @@ Partial Public Class Form_ٍErsal
         End If
     End Sub
 
-    Private Sub Form9_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form9_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Set before the first load, so the form opens showing all branches.
         c1.Checked = True
         dbshow()
