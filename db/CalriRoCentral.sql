@@ -1,0 +1,4 @@
+-- CalriRoCentral: the central database on calriro.CentralServer (this machine unless set). calriro
+-- opens it to learn whether the central servers can be reached (Form_Main_mali_a1.IsConnectionAvailable)
+-- before it removes vouchers from the national accounts system; ErsalFensaro, which would copy the
+-- vouchers into its dbo.Sanad, returns before it does, so the database holds no table.
