@@ -22,7 +22,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
 
     End Sub
 
-    Private Sub Form_Kh_AsnadSarrsidShodeh_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub Form_Kh_AsnadSarrsidShodeh_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If TextBoxX1.Enabled = False Then
             ' Closing is cancelled for the same reason as starting a new document.
             e.Cancel = True
@@ -31,7 +31,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
     End Sub
 
-    Private Sub Form_Kh_AsnadSarrsidShodeh_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub Form_Kh_AsnadSarrsidShodeh_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             ' F2 starts a new document and F4 saves.
             Case Keys.F2
@@ -49,7 +49,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
 
     End Sub
 
-    Private Sub Form_Kh_AsnadSarrsidShodeh_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Form_Kh_AsnadSarrsidShodeh_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         ' Fills IdKh on this fiscal year's cheques from the row of the previous year (salmali - 1)
         ' that has the same sh_chek and sh_jari; for example a 1402 row gets the link of its 1401
         ' row. Only rows still at 0 are touched, and isnull keeps 0 when there is no prior-year
@@ -202,7 +202,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
 
     End Sub
 
-    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp
         Entekhab()
 
     End Sub

@@ -104,7 +104,7 @@ Partial Public Class Form_Kh_AsnadNekol
         End Try
 
     End Sub
-    Private Sub DataGridView1_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         enter_moshkhat()
     End Sub
     Private Sub Reset()
@@ -340,7 +340,7 @@ Partial Public Class Form_Kh_AsnadNekol
     End Sub
 
 
-    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp
         Entekhab()
     End Sub
 

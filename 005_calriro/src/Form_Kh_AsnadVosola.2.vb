@@ -213,7 +213,7 @@ Partial Public Class Form_Kh_AsnadVosola
 
         End Try
     End Sub
-    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp
         Entekhab()
     End Sub
 

@@ -295,7 +295,7 @@ Partial Public Class Form_Kh_AsnadVosola
         End Try
     End Sub
 
-    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         enter_moshkhat()
     End Sub
     ''' <summary>

@@ -13,7 +13,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     ''' income lines and its daryaft2tarikhtagir history. The bank and returned branches also copy
     ''' the latest nagde_vagozari_bank deposit record.
     ''' </summary>
-    Private Sub انتقالبهسالمالیبعدToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub انتقالبهسالمالیبعدToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles انتقالبهسالمالیبعدToolStripMenuItem.Click
 
         ' An empty grid does nothing and shows no message.
         If Me.DataGridView1.Rows.Count > 0 Then

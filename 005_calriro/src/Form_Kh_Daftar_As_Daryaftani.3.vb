@@ -19,7 +19,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         ' Modal, so this form waits until the dialog closes.
         Form_TestAsnadBaDaryaft1.ShowDialog()
 
@@ -29,7 +29,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     ''' Copies ListBox7 into TextBoxX2 on every text change. Any exception from the assignment is
     ''' discarded.
     ''' </summary>
-    Private Sub ListBox7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBox7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox7.TextChanged
         Try
             TextBoxX2.Text = ListBox7.Text
         Catch ex As Exception
@@ -40,7 +40,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     ''' <summary>
     ''' Mirrors ListBox3 into TextBoxX1 the same way.
     ''' </summary>
-    Private Sub ListBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox3.TextChanged
         Try
             TextBoxX1.Text = ListBox3.Text
         Catch ex As Exception
@@ -53,7 +53,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     ''' Exports the grid on the selected tab. Index 0 uses DataGridView1, and any other tab index
     ''' uses DataGridView11.
     ''' </summary>
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         If TabControl1.SelectedTabIndex = 0 Then
 
             ' An empty grid exports nothing and shows no message; the handler just returns.

@@ -122,7 +122,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
 
     End Sub
 
-    Private Sub TabControl1_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.TabStripTabChangedEventArgs)
+    Private Sub TabControl1_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
         reset()
 
         c1.SelectedIndex = 1
@@ -174,12 +174,12 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     End Sub
 
 
-    Private Sub PrintToolStripButton_Click(sender As Object, e As EventArgs)
+    Private Sub PrintToolStripButton_Click(sender As Object, e As EventArgs) Handles PrintToolStripButton.Click
 
         print()
     End Sub
 
-    Private Sub تاریخدریافتToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub تاریخدریافتToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles تاریخدریافتToolStripMenuItem.Click
         If TabControl1.SelectedTabIndex = 0 Then
             If DataGridView1.Rows.Count > 0 Then
 

@@ -108,7 +108,7 @@ Partial Public Class Form_Tarif_Deh
 
     End Function
 
-    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
         If KilidOmomi.Text.Trim = "" Then
             Pmsgbox.ShowMessage(1, "کلید عمومی ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub

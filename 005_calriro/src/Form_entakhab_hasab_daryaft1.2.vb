@@ -109,7 +109,7 @@ Partial Public Class Form_entakhab_hasab_daryaft1
             End If
         End If
     End Sub
-    Private Sub Form_entakhab_hasab_daryaft1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_entakhab_hasab_daryaft1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         entekkabtest = False
         If set_narmafzar.NoeMali <> 4 Then
             CheckBox1.Checked = 0

@@ -180,7 +180,7 @@ Public Class Form_entakhab_shand_a1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub DataGridView2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
         Call entakhab()
     End Sub
 

@@ -286,7 +286,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
     End Sub
 
-    Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         Try
             TextboxX_fensaro3.Text = TextboxX_fensaro1.Text & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString).ToString
             TextboxX_fensaro4.Text = DataGridView3.CurrentRow.Cells(1).Value.ToString.ToString
@@ -299,7 +299,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         End Try
     End Sub
 
-    Private Sub DataGridView4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellDoubleClick
         Try
             If set_narmafzar.NoeMali = 1 Or (set_narmafzar.NoeMali = 0 And set_narmafzar.SystemB = True) Then
                 ' Val is not applied here: the fourth character of cell 4 is compared to 2 as a

@@ -4,7 +4,7 @@ Imports DevComponents.DotNetBar.Controls
 Partial Public Class Form_tarif_hasab_Vabaste
     Inherits System.Windows.Forms.Form
 
-    Private Sub c1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub c1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1.SelectedIndexChanged
         gofl = ""
         ' Index 0 keeps only rows whose gofl is not '1' and index 1 keeps only those with '1'; any
         ' other index leaves gofl empty, so no status filter applies.
@@ -43,7 +43,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
     End Sub
 
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_tarif_hasab_VabasteAfrad.ShowDialog()
 
     End Sub
@@ -52,7 +52,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Dim rdo1 As New DataTable
         Dim sql As String = ""
         Dim sql_where As String = ""

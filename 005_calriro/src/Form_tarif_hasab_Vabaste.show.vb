@@ -30,9 +30,9 @@ Partial Class Form_tarif_hasab_Vabaste
         Return dt
     End Function
 
-    ''' <summary>Lists the groups (groh_vabaste) of the open year in DataGridView1; s1 holds the search filter.</summary>
+    ''' <summary>Lists the groups (groh_vabaste) of the open year in DataGridView1; s1 holds the search filter, gofl the active/inactive choice (c1).</summary>
     Private Sub db_m_show()
-        Using cmd = ScopeCommand("select * from groh_vabaste where 1=1 " & s1)
+        Using cmd = ScopeCommand("select * from groh_vabaste where 1=1 " & s1 & gofl)
             BindLevel(DataGridView1, Fill(cmd), "code_m")
         End Using
     End Sub
@@ -53,7 +53,7 @@ Partial Class Form_tarif_hasab_Vabaste
         For i As Integer = level + 1 To 3
             sql &= " and isnull(" & codes(i) & ",0)=0"
         Next
-        Using cmd = ScopeCommand(sql & " " & s1)
+        Using cmd = ScopeCommand(sql & " " & s1 & gofl)
             cmd.Parameters.AddWithValue("@code_groh", Val(TextBoxX8.Text))
             For i As Integer = 0 To level - 1
                 cmd.Parameters.AddWithValue("@p" & i, parents(i))

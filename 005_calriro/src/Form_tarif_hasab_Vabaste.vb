@@ -45,7 +45,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         End Try
     End Sub
     '*****
-    Private Sub DataGridView3_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellEnter
         Try
             TextBox1.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value)
@@ -57,7 +57,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         End Try
     End Sub
     '*****
-    Private Sub DataGridView4_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellEnter
         Try
             TextBox1.Text = Trim(DataGridView4.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView4.CurrentRow.Cells(1).Value)

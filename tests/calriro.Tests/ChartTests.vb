@@ -31,10 +31,7 @@ Public Class ChartTests
     ' group in the organisation's years.
     <Fact>
     Public Sub RelatedSubGroupIsSavedUnderItsGroup()
-        Dim main = MainWindow()
-        Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1", Sub(f) If Not Ctl(Of CheckBox)(f, "c1").Checked Then Raise(Ctl(Of Control)(f, "c1"), "OnClick", EventArgs.Empty))
-        Leave(main)
-        main = MainWindow()
+        Dim main = CostCentresOn()
         Try
             Exec("delete from groh_vabaste where code_m=71 and code_dy='0'; delete from zirgroh_vabaste where code_groh=71 and code_dy='0'")
             Exec("insert into groh_vabaste (salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,71,N'پیمانکاران','',0,'0','0','0','0','0')", args:={"@y", Year})
@@ -58,4 +55,35 @@ Public Class ChartTests
             Leave(main)
         End Try
     End Sub
+    ' The list's choice "غیر فعال" (c1) shows the inactive groups only, "فعال" the others.
+    <Fact>
+    Public Sub InactiveRelatedGroupsAreListedApart()
+        Dim main = CostCentresOn()
+        Try
+            Exec("delete from groh_vabaste where code_m in (72,73) and code_dy='0'")
+            For Each g In {({72, 0}), ({73, 1})}
+                Exec("insert into groh_vabaste (salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,@m,N'گروه',N'',@g,'0','0','0','0','0')", args:={"@y", Year, "@m", g(0), "@g", g(1)})
+            Next
+            Dim shown As New List(Of String)
+            Working(Item(main, "تعریفمراکزهزینهToolStripMenuItem"), "Form_tarif_hasab_Vabaste",
+                    Sub(f)
+                        For Each choice In {1, 0}
+                            Ctl(Of ComboBox)(f, "c1").SelectedIndex = choice
+                            shown.Add(String.Join(",", Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) Val(r.Cells(0).Value & "")).Where(Function(c) c = 72 Or c = 73)))
+                        Next
+                    End Sub)
+            Assert.Equal({"73", "72"}, shown)
+        Finally
+            Exec("delete from groh_vabaste where code_m in (72,73) and code_dy='0'")
+            Leave(main)
+        End Try
+    End Sub
+
+    ' The accounting window after cost centres (related accounts) are turned on in its settings.
+    Private Function CostCentresOn() As Form_Main_mali_a1
+        Dim main = MainWindow()
+        Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1", Sub(f) If Not Ctl(Of CheckBox)(f, "c1").Checked Then Raise(Ctl(Of Control)(f, "c1"), "OnClick", EventArgs.Empty))
+        Leave(main)
+        Return MainWindow()
+    End Function
 End Class
