@@ -347,8 +347,8 @@ Partial Public Class Form_Main_mali_a1
         A.Dispose()
     End Sub
 
-    ' "مدیریت سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
-    Private Sub ایجادسالمالیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ایجادسالمالیToolStripMenuItem.Click
+    ' "مدیریت سال مالی" and "انتخاب سال مالی": the fiscal years, shown as set_data.LodeSalmali shows them; no year need be chosen yet.
+    Private Sub ایجادسالمالیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ایجادسالمالیToolStripMenuItem.Click, انتخابسالمالیToolStripMenuItem.Click
         If set_data.TestShow("اطلاعات پایه", "مدیریت سال مالی") = False Then Exit Sub
         set_data.LodeSalmali()
     End Sub
@@ -411,6 +411,11 @@ Partial Public Class Form_Main_mali_a1
             Exit Sub
         End If
         Form_salmali.updatebodje(CStr(set_data.salmali), CStr(set_data.id_salmali), 0)
+    End Sub
+
+    ' "بازیابی نسخه پشتیبان": Frm_Restore, as the village management (Form_Tarif_Deh) opens it.
+    Private Sub بازیابینسخهپشتیبانToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles بازیابینسخهپشتیبانToolStripMenuItem.Click
+        Frm_Restore.ShowDialog()
     End Sub
 
 End Class
