@@ -1397,6 +1397,11 @@ CREATE TABLE [dbo].[sharcat] (
 )
 GO
 
+-- The company's one row, as the database is made: the company-details window
+-- (Form_moshakhasat_shercat) updates it with no WHERE, and the main window reads its name.
+INSERT INTO dbo.sharcat (name, astan, Address, tel, fax) VALUES (N'', N'', N'', N'', N'')
+GO
+
 CREATE TABLE [dbo].[taraz_a] (
     [code_g] int NULL,
     [code_m] int NULL,

@@ -6,7 +6,8 @@ Partial Class Frm_main
         ' The warehouse database is the one the backups name FullBakup_mivirel.
         If DatabaseNameAnbar = "" Then DatabaseNameAnbar = "mivirel"
         Visible = False
-        Dim frm As New mivirel.Form_voroda
+        ' mivirel's forms all read its sign-in's default instance (its connection con, the user's code).
+        Dim frm As mivirel.Form_voroda = mivirel.Form_voroda.Instance
         frm.ShowDialog()
         Visible = True
     End Sub

@@ -256,6 +256,8 @@ Partial Public Class Form_DarkhastAsAnbar
                 codeA = Val(TextBox1.Text)
                 TextBox1.Clear()
                 TextBox1.Text = codeA
+                ' The request is opened again as registered (TextBox10), as typing its number opens it.
+                insertaval()
             End If
         End If
 

@@ -336,7 +336,7 @@ Partial Public Class Form_DarkhastAsAnbar
 
     End Sub
 
-    Private Sub t3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t3.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.ActiveControl = TextBox2
             TextBox2.SelectAll()
@@ -362,7 +362,7 @@ Partial Public Class Form_DarkhastAsAnbar
         Form_tarif_hasab_a.ShowDialog()
 
     End Sub
-    Private Sub t3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub t3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t3.TextChanged
 
         If Trim(t3.Text) = "0" Then
             t3.Clear()
@@ -406,7 +406,7 @@ Partial Public Class Form_DarkhastAsAnbar
         ds = Nothing
     End Sub
 
-    Private Sub TextBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged
         ' Slashes are stripped and the digits regrouped, so 12345678 becomes "1234/56/78".
         ' Assigning Text raises TextChanged again, but the second pass yields the same text.
         TextBox6.Text = Format(Val(Replace(TextBox6.Text, "/", "")), "####/##/##")
@@ -415,7 +415,7 @@ Partial Public Class Form_DarkhastAsAnbar
         TextBox6.SelectionStart = Len(TextBox6.Text)
     End Sub
 
-    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox2.Focus()
         End If
@@ -423,7 +423,7 @@ Partial Public Class Form_DarkhastAsAnbar
             TextBox6.Focus()
         End If
     End Sub
-    Private Sub TextBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox6.KeyDown
         If e.KeyCode = Keys.Up Then
             TextBox4.Focus()
         End If
@@ -431,7 +431,7 @@ Partial Public Class Form_DarkhastAsAnbar
             t3.Focus()
         End If
     End Sub
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         Form_tarif_hasab_a.ShowDialog()
 
     End Sub

@@ -70,7 +70,7 @@ Partial Public Class Form_DarkhastAsAnbar
 
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         If Trim(TextBox10.Text) <> "" And Trim(TextBox10.Text) <> "-1" Then
 
             Form_zamayemD1.code_sform = Val(TextBox1.Text)

@@ -120,7 +120,7 @@ Partial Public Class Form_DarkhastAsAnbar
         cmd.ExecuteNonQuery()
     End Sub
 
-    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is allowed when TextBox10 is filled, when there is no form number, or when the
         ' grid is empty. Otherwise the close is cancelled with a warning that the form is not
         ' saved.
@@ -138,7 +138,7 @@ Partial Public Class Form_DarkhastAsAnbar
     ''' <summary>
     ''' F4 saves, F5 deletes, F2 starts a new form, F8 runs b_sabt and F6 prints.
     ''' </summary>
-    Private Sub Form_Gabz_Anbar_magdari_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_Gabz_Anbar_magdari_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F4 Then 'sabt F4
             Call sabt_a()
         End If
@@ -156,7 +156,7 @@ Partial Public Class Form_DarkhastAsAnbar
         End If
     End Sub
 
-    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         Dim columnStyle As New DataGridViewCellStyle()
         columnStyle.Alignment = DataGridViewContentAlignment.BottomRight

@@ -3,7 +3,7 @@ Partial Public Class Form_DarkhastKar1
 
     Friend WithEvents TextBox15 As System.Windows.Forms.TextBox
 
-    Private Sub t5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.ActiveControl = t3
             t3.SelectAll()
@@ -30,15 +30,15 @@ Partial Public Class Form_DarkhastKar1
         End If
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Form_tarif_hasab_a.ShowDialog()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         Form_tarif_hasab_a.ShowDialog()
     End Sub
 
-    Private Sub Form_DarkhastKar1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_DarkhastKar1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 End Class

@@ -299,7 +299,7 @@ Partial Public Class Form_DarkhastKar1
         TextBox4.SelectionStart = Len(TextBox4.Text)
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         ' Both blank and -1 mean the form has not been saved yet.
         If Trim(TextBox10.Text) = "" Or Trim(TextBox10.Text) = "-1" Then
             Pmsgbox.ShowMessage(1, "فرم فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -317,7 +317,7 @@ Partial Public Class Form_DarkhastKar1
     End Sub
 
 
-    Private Sub tt2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tt2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tt2.TextChanged
         Dim stxt As String
         stxt = tt2.Text
         ' Inserts slashes as digits are typed. For example, "12345678" becomes "1234/56/78". With
@@ -326,14 +326,14 @@ Partial Public Class Form_DarkhastKar1
         tt2.SelectionStart = Len(Me.tt2.Text)
     End Sub
 
-    Private Sub tt1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tt1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tt1.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.tt2.Focus()
         End If
     End Sub
 
 
-    Private Sub tt2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tt2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tt2.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.tt1.Focus()
         End If
@@ -342,7 +342,7 @@ Partial Public Class Form_DarkhastKar1
         End If
     End Sub
 
-    Private Sub t3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t3.KeyDown
         If e.KeyCode = Keys.Up Then
             Me.ActiveControl = Me.TextBox2
             TextBox2.SelectAll()
@@ -369,7 +369,7 @@ Partial Public Class Form_DarkhastKar1
     ''' Runs a fresh query for the current fiscal year on every keystroke. Appending "" turns a
     ''' Nothing codesalmali into empty text.
     ''' </summary>
-    Private Sub t3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t3.TextChanged
         Dim i, j As Integer
         Dim s As Integer
         ' Clearing raises TextChanged again with empty text before this call continues.
@@ -412,7 +412,7 @@ Partial Public Class Form_DarkhastKar1
     ''' <summary>
     ''' Same lookup as t3_TextChanged, for the consuming account shown in t6.
     ''' </summary>
-    Private Sub t5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t5.TextChanged
         Dim i, j As Integer
         Dim s As Integer
         If Trim(t5.Text) = "0" Then

@@ -135,7 +135,7 @@ Partial Public Class Form_DarkhastKharid1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is blocked only when TextBox10 is empty, a form number is present and the grid
         ' has rows.
         If Trim(TextBox10.Text) <> "" Or Trim(t1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
@@ -147,7 +147,7 @@ Partial Public Class Form_DarkhastKharid1
         ' Setting "-1" makes the next Shown start a new form through ne().
         t1.Text = "-1"
     End Sub
-    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dataGridViewCellStyle1 As New System.Windows.Forms.DataGridViewCellStyle
         Dim dataGridViewCellStyle2 As New System.Windows.Forms.DataGridViewCellStyle
         Dim dataGridViewCellStyle3 As New System.Windows.Forms.DataGridViewCellStyle

@@ -103,7 +103,7 @@ Partial Public Class Form_DarkhastKharid1
         End If
     End Sub
 
-    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Keys.F4 Then
             sabt_a()
@@ -196,7 +196,7 @@ Partial Public Class Form_DarkhastKharid1
         End If
     End Sub
 
-    Private Sub Form_Gabz_Anbar_riyali_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Gabz_Anbar_riyali_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ta1.BackColor = Color.PowderBlue
         ta2.BackColor = Color.PowderBlue
         ta3.BackColor = Color.PowderBlue

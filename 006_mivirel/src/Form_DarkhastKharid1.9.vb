@@ -187,7 +187,7 @@ Partial Public Class Form_DarkhastKharid1
 
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         ' Here a form counts as saved when TextBox10 is neither blank nor "-1". This differs from
         ' the less-than-1 test in the print handler.
         If Trim(TextBox10.Text) <> "" And Trim(TextBox10.Text) <> "-1" Then
@@ -205,7 +205,7 @@ Partial Public Class Form_DarkhastKharid1
         End If
     End Sub
 
-    Private Sub th_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub th_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles th.TextChanged
         ' This uses the same slash formatting as TextBox2, for example "13990512" becomes
         ' "1399/05/12".
         Me.th.Text = Format(Val(Replace(Me.th.Text, "/", "")), "####/##/##")

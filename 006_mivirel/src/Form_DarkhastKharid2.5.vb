@@ -279,14 +279,14 @@ Partial Public Class Form_DarkhastKharid2
 
     End Sub
 
-    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
 
         Form_tarif_hasab_a.ShowDialog()
 
 
     End Sub
 
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
 
         Form_tarif_hasab_a.ShowDialog()
 

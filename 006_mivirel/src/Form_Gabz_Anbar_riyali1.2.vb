@@ -188,7 +188,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         End If
 
     End Sub
-    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not (Trim(TextBox10.Text) <> "" Or Trim(TextBox1.Text) = "" Or Me.DataGridView1.Rows.Count < 1) Then
             ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
@@ -197,7 +197,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         End If
         TextBox1.Text = "-1"
     End Sub
-    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim dataGridViewCellStyle2 As New System.Windows.Forms.DataGridViewCellStyle
         dataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.BottomRight
 

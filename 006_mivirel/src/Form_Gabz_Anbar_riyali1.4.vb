@@ -158,4 +158,56 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Starts a receipt while none is open and the grid is empty, as the goods issue does
+    ''' (Form_Havale_Anbar_riyali.insert): its header and first line under the next number, which is
+    ''' then opened (TextBox1).
+    ''' </summary>
+    Private Sub insert()
+        If Trim(TextBox1.Text) <> "" Or DataGridView1.Rows.Count > 0 Then Exit Sub
+        Dim code As Integer = max_code()
+        Dim cmd As New SqlCommand("insert into g_anbar1 (salmali,code_g,code_a,date,sharh,noe) values (@salmali,@code_g,@code_a,@date,@sharh,'a')", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+        cmd.Parameters.AddWithValue("@code_g", code)
+        cmd.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
+        cmd.Parameters.AddWithValue("@date", Trim(TextBox2.Text))
+        cmd.Parameters.AddWithValue("@sharh", Trim(TextBox15.Text))
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "insert into g_anbar2 (salmali,code_g,r,tadad,mab_v,code_a,noe) values (@salmali,@code_g,1,0,0,@code_a,'a')"
+        cmd.ExecuteNonQuery()
+        TextBox1.Text = code
+    End Sub
+
+    ' Enter on the description writes a new receipt and goes to its first line, as the goods
+    ' issue's description does (Form_Havale_Anbar_riyali.TextBox3_KeyDown).
+    Private Sub TextBox15_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox15.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
+            Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        insert()
+        sabt1()
+        If DataGridView1.Rows.Count > 0 Then
+            Me.ActiveControl = DataGridView1
+            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(3)
+        End If
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        sabt_a()
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        b_sabt()
+    End Sub
+
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        del()
+    End Sub
+
+    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
+        print()
+    End Sub
 End Class

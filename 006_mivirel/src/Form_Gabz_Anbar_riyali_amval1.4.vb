@@ -290,7 +290,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
     ''' <summary>
     ''' Key map: F4 calls sabt_a, F5 del, F2 ne, F8 b_sabt and F6 print.
     ''' </summary>
-    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Windows.Forms.Keys.F4 Then
             sabt_a()

@@ -88,7 +88,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         t7.Text = Val(Replace(TextBox4.Text, ",", "")) + Val(Replace(t2.Text, ",", "")) + Val(Replace(t6.Text, ",", "")) - Val(Replace(t4.Text, ",", ""))
 
     End Sub
-    Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
         ' Lets only digits, backspace and comma through; any other key is replaced.
         If Not IsNumeric(e.KeyChar) And (e.KeyChar <> vbBack) And e.KeyChar <> "," Then e.KeyChar = ""
     End Sub

@@ -281,7 +281,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
 
     End Sub
 
-    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F4 Then
             sabt_a()
         End If

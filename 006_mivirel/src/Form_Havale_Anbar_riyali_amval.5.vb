@@ -214,7 +214,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles کاردکسکالاToolStripMenuItem.Click
         Try
             Form_kardaks_kalaa1.new1()
             Form_kardaks_kalaa1.NoeKalaAsli = 1

@@ -165,7 +165,7 @@ Partial Public Class Form_SoratjalaseTahvil
         End If
     End Sub
 
-    Private Sub t4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub t4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t4.TextChanged
         Me.t4.Text = Format(Val(Replace(t4.Text, ",", "")), "###,###,###,###,###,###")
         Me.t4.SelectionStart = Len(Me.t4.Text)
         If Me.t4.Text = "0" Then Me.t4.Clear()
@@ -177,7 +177,7 @@ Partial Public Class Form_SoratjalaseTahvil
         If e.KeyCode = Keys.Enter Then Me.t2.Focus()
     End Sub
 
-    Private Sub t2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t2.KeyDown
         If e.KeyCode = Keys.Up Then Me.t1.Focus()
         If e.KeyCode = Keys.Enter Then Me.t3.Focus()
     End Sub
@@ -192,12 +192,12 @@ Partial Public Class Form_SoratjalaseTahvil
         If e.KeyCode = Keys.Enter Then Me.t5.Focus()
     End Sub
 
-    Private Sub t5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyDown
         If e.KeyCode = Keys.Up Then Me.t4.Focus()
         If e.KeyCode = Keys.Enter Then Me.t6.Focus()
     End Sub
 
-    Private Sub t6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub t6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t6.KeyDown
         If e.KeyCode = Keys.Up Then Me.t5.Focus()
     End Sub
 

@@ -361,7 +361,7 @@ Partial Public Class Form_anbargardani
         Call db_show()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_filter_Mojodiavaldorea.ShowDialog()
     End Sub
 

@@ -75,7 +75,7 @@ Partial Public Class Form_anbargardani
         TextBox5.SelectionStart = Len(TextBox5.Text)
         If TextBox5.Text = "0" Then TextBox5.Clear()
     End Sub
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         TextBox3.Text = Format(Val(Replace(TextBox3.Text, ",", "")), "###,###,###,###,###,#.##")
         TextBox3.SelectionStart = Len(TextBox3.Text)
         If TextBox3.Text = "0" Then TextBox3.Clear()

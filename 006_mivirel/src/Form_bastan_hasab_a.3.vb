@@ -275,7 +275,7 @@ Partial Public Class Form_bastan_hasab_a
         TextBox6.SelectionStart = Len(TextBox6.Text)
     End Sub
 
-    Private Sub DataGridView2_ColumnDividerDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnDividerDoubleClickEventArgs)
+    Private Sub DataGridView2_ColumnDividerDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnDividerDoubleClickEventArgs) Handles DataGridView2.ColumnDividerDoubleClick
         Me.DataGridView2.Sort(Me.DataGridViewTextBoxColumn1, System.ComponentModel.ListSortDirection.Ascending)
     End Sub
 #Region " بستن حسابهای دائمی "

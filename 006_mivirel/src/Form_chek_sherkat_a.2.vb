@@ -27,7 +27,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' The date check comes first, then the selection, then test_chek1. The dialog opens in mode 2
     ''' only when all three pass.
     ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         If chek_date() Then
             If chek_sabt1() Then
                 If test_chek1() Then
@@ -45,7 +45,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' <summary>
     ''' Same as Button14 but with no due-date check, and the dialog opens in mode 3.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If chek_sabt1() Then
             If test_chek1() Then
                 Me.TextBox13.Text = 3
@@ -61,7 +61,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' decides the direction: if it is unchecked, every row is checked; otherwise every row is
     ''' cleared. A first cell with no value compares equal to False, so it counts as unchecked.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Trim(Me.TextBox14.Text) <> "1" Then
             Exit Sub
         End If
@@ -82,7 +82,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' <summary>
     ''' Same toggle for DataGridView2, with the same TextBox14 gate and first-row rule.
     ''' </summary>
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If Trim(Me.TextBox14.Text) <> "1" Then
             Exit Sub
         End If
@@ -222,7 +222,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' The lock check runs before the posted check, so the message about a voucher opened by
     ''' another user wins when both apply. Nothing is written unless the user answers Yes.
     ''' </summary>
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         If chek_sabt2() Then
             chek_sand()
             If Not flag_sand Then
@@ -379,7 +379,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' of zero formats to an empty box. Setting Text fires this event again, but the second pass
     ''' gives the same text, so it stops there.
     ''' </summary>
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         TextBox4.Text = Format(Val(Replace(TextBox4.Text, ",", "")), "###,###,###,###,###,###")
         ' Reformatting puts the caret back at the start, so it is moved to the end to let typing
         ' continue.
@@ -389,7 +389,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' <summary>
     ''' Same thousands grouping as TextBox4.
     ''' </summary>
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         TextBox2.Text = Format(Val(Replace(TextBox2.Text, ",", "")), "###,###,###,###,###,###")
         TextBox2.SelectionStart = Len(TextBox2.Text)
     End Sub

@@ -309,7 +309,7 @@ Partial Public Class Form_chek_sherkat_a
         Me.ActiveControl = Me.DataGridView1
     End Sub
 
-    Private Sub TextBox13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox13.TextChanged
         If Trim(TextBox13.Text) = "1" Then
             If Trim(TabControl1.SelectedTab.Name) = "TabItem1" Then ' the code to show datag1
 

@@ -36,7 +36,7 @@ Partial Public Class Form_factor_b_kharid_A
         End If
 
     End Sub
-    Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.TextChanged
 
         If TextBox12.Text = "." Then
             TextBox12.Text = "0."
@@ -49,14 +49,14 @@ Partial Public Class Form_factor_b_kharid_A
 
 
     End Sub
-    Private Sub TextBox10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox10.TextChanged
         ' Setting Text here raises TextChanged again. The second pass produces the same string, so
         ' it stops there. With this pattern 0 formats as an empty string.
         TextBox10.Text = Format(Val(Replace(TextBox10.Text, ",", "")), "###,###,###,###,###,###")
         TextBox10.SelectionStart = Len(TextBox10.Text)
 
     End Sub
-    Private Sub TextBox11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox11.TextChanged
         TextBox11.Text = Format(Val(Replace(TextBox11.Text, ",", "")), "###,###,###,###,###,###")
         TextBox11.SelectionStart = Len(TextBox11.Text)
     End Sub

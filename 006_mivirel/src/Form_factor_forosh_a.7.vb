@@ -331,7 +331,7 @@ Partial Public Class Form_factor_forosh_a
     End Sub
 
 
-    Private Sub TextBox7_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox7_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox7.KeyUp
         Dim ma As Double
         Dim ma_bedehi As Double
         ma_bedehi = Val(objDbfunctions.FunQry("SELECT sum(mablag_bad)-sum(mablag_bas) " & _

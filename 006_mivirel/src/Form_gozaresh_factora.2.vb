@@ -516,7 +516,7 @@ Partial Public Class Form_gozaresh_factora
         dataSet_hasab = Nothing
     End Sub
 
-    Private Sub TextBox20_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox20_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox20.TextChanged
         Dim oledbAdapter_tarh As New SqlClient.SqlDataAdapter
         Dim dataSet_hasab As New DataSet
         oledbAdapter_tarh.SelectCommand = New SqlClient.SqlCommand

@@ -436,7 +436,7 @@ Partial Public Class Form_main
         End If
     End Sub
 
-    Private Sub صToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub صToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles صToolStripMenuItem.Click
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
 
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام " _

@@ -204,7 +204,7 @@ Partial Public Class Form_mojode_aval_dore_amval
 
     End Sub
 
-    Private Sub Form_mojode_aval_dore_amval_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_mojode_aval_dore_amval_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is allowed only if the form is registered, has no code, or has no rows. An
         ' unregistered form that has rows blocks the close.
         If Val(TextBox10.Text) <> 0 Or Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
@@ -357,7 +357,7 @@ Partial Public Class Form_mojode_aval_dore_amval
         End Try
     End Sub
 
-    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles کاردکسکالاToolStripMenuItem.Click
         Try
             Form_kardaks_kalaa1.new1()
             Form_kardaks_kalaa1.NoeKalaAsli = 1
@@ -376,12 +376,12 @@ Partial Public Class Form_mojode_aval_dore_amval
 
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Form_filter_MojodiavaldoreAmval.s = ""
         db_show()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_filter_MojodiavaldoreAmval.ShowDialog()
 
     End Sub

@@ -153,7 +153,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
         If e.KeyCode = Keys.F6 Then print()
     End Sub
 
-    Private Sub Form_mojode_aval_dore_amval_vahedha_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_mojode_aval_dore_amval_vahedha_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing is blocked only when the form is unposted, has a code, and has at least one row.
         If Val(TextBox10.Text) <> 0 Or Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
@@ -318,7 +318,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
 
         Form_tarif_anbar_a1.ShowDialog()
     End Sub
-    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفحسابToolStripMenuItem.Click
         If Not Trim(TextBox1.Text) = Trim(TextBox22.Text) Then
             Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -372,12 +372,12 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
     End Sub
 
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Form_filter_MojodiavaldoreAmvalVahed.s = ""
         db_show()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_filter_MojodiavaldoreAmvalVahed.ShowDialog()
     End Sub
 
@@ -385,7 +385,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
 
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         ' Strips the slashes and reformats the digits, so "14020115" becomes "1402/01/15". Setting
         ' Text again gives the same string, so the handler does not keep re-raising.
         TextBox3.Text = Format(Val(Replace(TextBox3.Text, "/", "")), "####/##/##")

@@ -249,7 +249,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
         End If
     End Sub
 
-    Private Sub Form_mojode_aval_dore_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_mojode_aval_dore_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing is allowed when the document is registered, has no code, or has no rows.
         ' Otherwise it is cancelled with a "not registered" message.
@@ -402,7 +402,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
     End Sub
 
-    Private Sub تعریفانبارToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفانبارToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفانبارToolStripMenuItem.Click
         Form_tarif_anbar_a1.ShowDialog()
 
     End Sub
@@ -411,7 +411,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
     End Sub
 
-    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Try
             System.Diagnostics.Process.Start(Form_voroda.directory & "\help\" & "Page2093.exe")
         Catch ex As Exception
@@ -420,7 +420,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
     End Sub
 
-    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub کاردکسکالاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles کاردکسکالاToolStripMenuItem.Click
         Try
             ' Resets the ledger form before filling it from the current row (cells 1, 7 and 8) and
             ' TextBox6. Any failure, such as having no current row, means the ledger is not shown.
@@ -441,13 +441,13 @@ Partial Public Class Form_mojode_aval_dorea_r1
         End Try
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         ' Clears the filter so db_show reloads every row.
         Form_filter_Mojodiavaldorea.s = ""
         db_show()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_filter_Mojodiavaldorea.ShowDialog()
     End Sub
 

@@ -12,7 +12,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
     Public salmali_gabli As Integer
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         ' The record is treated as held by another user whenever the trimmed texts differ; nothing
         ' is deleted or inserted in that case.
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then

@@ -116,7 +116,7 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
-    Private Sub چاپچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub چاپچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپچکToolStripMenuItem.Click
         ' A TextBox10 value of zero or empty means the voucher has not been saved, so there is no
         ' cheque to print.
         If Val(TextBox10.Text) = 0 Then
@@ -138,7 +138,7 @@ Partial Public Class Form_pardakhta
         End Try
     End Sub
 
-    Private Sub TextBox18_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox18_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox18.KeyDown
         ' Enter moves to the next field and runs sabt1 again. Up goes back to the previous field.
         If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = TextBox24
@@ -240,7 +240,7 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
-    Private Sub TextBox24_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox24_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox24.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = TextBox13
             sabt1()
@@ -250,7 +250,7 @@ Partial Public Class Form_pardakhta
         End If
     End Sub
 
-    Private Sub تائیدیهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تائیدیهچکToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تائیدیهچکToolStripMenuItem.Click
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
             Pmsgbox.ShowMessage(1, " کد شماره " & TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -322,7 +322,7 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
-    Private Sub TextBox24_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox24_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox24.TextChanged
         ' A lone "0" is cleared so the field shows empty instead of zero.
         If Trim(TextBox24.Text) = "0" Then
             TextBox24.Clear()
@@ -361,12 +361,12 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
 
         Me.Close()
     End Sub
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         Try
 
             DataGridView2.EndEdit()
@@ -395,7 +395,7 @@ Partial Public Class Form_pardakhta
 
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         Try
 
             DataGridView2.EndEdit()
@@ -422,7 +422,7 @@ Partial Public Class Form_pardakhta
         End Try
     End Sub
 
-    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
         If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
             Pmsgbox.ShowMessage(1, " کد شماره " & TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -460,7 +460,7 @@ Partial Public Class Form_pardakhta
         End Try
     End Sub
 
-    Private Sub تعریفدستهچکToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub تعریفدستهچکToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تعریفدستهچکToolStripMenuItem1.Click
         Form_Tarife_Daste_Cheke_a.ShowDialog()
     End Sub
 End Class

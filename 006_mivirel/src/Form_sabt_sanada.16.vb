@@ -8,7 +8,7 @@ Partial Public Class Form_sabt_sanada
         End If
     End Sub
     
-    Private Sub Form_sabt_sanad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form_sabt_sanad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
         Catch ex As Exception

@@ -3,6 +3,8 @@ Imports System.Reflection
 ''' <summary>mivirel runs beside the suite's other parts in bin/ (Fensaro, calriro, the text box), as at a real start.</summary>
 Module Bin
     Private hooked As Boolean
+    ''' <summary>The program folder, bin/, where the programs run from.</summary>
+    Public Folder As String
 
     Sub Hook()
         If hooked Then Return
@@ -11,7 +13,8 @@ Module Bin
         Do While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir, "build.sh"))
             dir = Path.GetDirectoryName(dir)
         Loop
-        Dim folder As String = Path.Combine(If(dir, "."), "bin")
+        Bin.Folder = Path.Combine(If(dir, "."), "bin")
+        Dim folder As String = Bin.Folder
         AddHandler AppDomain.CurrentDomain.AssemblyResolve,
             Function(s, e)
                 Dim name As String = New AssemblyName(e.Name).Name

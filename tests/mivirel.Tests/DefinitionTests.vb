@@ -1,6 +1,6 @@
 Imports mivirel
 
-' The base definitions of the year: warehouses and units of measure, through their own forms.
+' The base definitions: the company, and the year's warehouses and units of measure, through their own forms.
 Public Class DefinitionTests
     Shared Sub New()
         Bin.Hook()
@@ -71,5 +71,23 @@ Public Class DefinitionTests
             t.Stop()
             f.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompanyDetailsAreStoredAndTheMainWindowShowsTheName()
+        Connect()
+        Dim t = Answer()
+        Try
+            Within(Of calriro.Form_moshakhasat_shercat)(Sub() Item(Main, "moshakhasat_shercat").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox1", "دهیاری نمونه")
+                    SetText(f, "TextBox4", "04133334444")
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("04133334444", Sql("select tel from sharcat where name=@p0", "دهیاری نمونه"))
+        Assert.Equal("دهیاری نمونه", Txt(Main, "ToolStripTextBox4"))
     End Sub
 End Class

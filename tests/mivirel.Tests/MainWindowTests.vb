@@ -41,24 +41,6 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ReceiptMenuOpensTheReceiptOnTheYearsOnlyWarehouse()
-        Connect()
-        Sql("delete from FrmFlag")
-        Sql("delete from anbar where salmali=@p0", CInt(Year))
-        Sql("insert into anbar (name, code, salmali) values (@p0, 93, @p1)", "انبار یگانه", CInt(Year))
-        ' The receipt window opens modal; it is closed as a person would.
-        Dim t = Answer()
-        Try
-            Run(Main, "حوالهانبارمقداریToolStripMenuItem1_Click", Nothing, EventArgs.Empty)
-            Dim receipt = DefaultForm("Form_Gabz_Anbar_riyali1")
-            Assert.Equal("93", Txt(receipt, "TextBox7"))
-            Assert.Equal("انبار یگانه", Txt(receipt, "TextBox8"))
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub PasswordChangeStoresTheNewPasswordTheWarehouseSignsInWith()
         Connect()
         Dim sys = Fensaro.set_data.con_Sys

@@ -12,12 +12,22 @@ Imports System.Reflection
 Module SignedIn
     ReadOnly Server As String = If(Environment.GetEnvironmentVariable("MIVIREL_TEST_SERVER"), "127.0.0.1")
     Public Const Year As String = "901"
+    Public Const User As Integer = 900
 
     ' The program's default form instances (My.Forms), as its own code reaches them.
-    Function DefaultForm(name As String) As Form
-        Dim forms As Object = GetType(mivirel.Form_main).Assembly.GetType("mivirel.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
+    Function DefaultForm(name As String, Optional program As Type = Nothing) As Form
+        Return CType(Forms(program).GetType().GetProperty(name).GetValue(Forms(program)), Form)
     End Function
+
+    Private Function Forms(program As Type) As Object
+        Dim a = If(program, GetType(mivirel.Form_main)).Assembly
+        Return a.GetType(a.GetName().Name & ".My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+    End Function
+
+    ''' <summary>Ends a default form instance, as when the program has not opened it yet.</summary>
+    Sub Forget(name As String)
+        Forms(Nothing).GetType().GetProperty(name).SetValue(Forms(Nothing), Nothing)
+    End Sub
 
     Function Member(f As Object, name As String) As Object
         Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
@@ -87,6 +97,14 @@ Module SignedIn
                 t.Stop()
             End Try
         End If
+        ' The signed-in user: the code typed in the sign-in (TextBox3), a vorod row with its rights;
+        ' Fensaro, which starts the program, holds the same user.
+        If CInt(Sql("select count(*) from vorod where code=@p0", User)) = 0 Then
+            Sql("insert into vorod (name, ramze, code, shercat, sal_mali, anbar, vahed, kala, hasab, tarif_karbar, takhir_ramz, tahia_poshtiban, bazyabi_poshtiban, bazkardan_gofl, gabz_riali, havale_riali, entagal_anbar, gabz_amval, havale_amval, forosh_amval, mojode_aval, kardaks, gozaresh_anbardari, daftar_anbar, daftar_amval, mojode_a_d_a, mojode_a_d_a_v, entagalamval, DarkhastKar, DarKastKharid, DarkhastKala, Flag) " &
+                "values (@p0, '', @p1, 'True','True','True','True',1,'True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True','True', 0)", "انباردار", User)
+        End If
+        If Txt(Voroda, "TextBox3") <> CStr(User) Then SetText(Voroda, "TextBox3", CStr(User))
+        Fensaro.set_data.IdKarbar = CStr(User)
         If Fensaro.set_data.con.State <> ConnectionState.Open Then
             Fensaro.set_data.con.ConnectionString = "server=" & Server & "; database=FensaroCompany ;user id = fensaro ; password= "
             Fensaro.set_data.con.Open()
@@ -116,11 +134,11 @@ Module SignedIn
         Return String.Join("|", c.Controls.Cast(Of Control).Select(Function(x) x.Text & "|" & Texts(x)))
     End Function
 
-    ''' <summary>Answers the program's questions as a person would (Yes, or OK), and notes their texts.</summary>
+    ''' <summary>Answers the program's message boxes as a person would (Yes, or OK), and notes their texts.</summary>
     Function Answer(Optional seen As List(Of String) = Nothing) As Timer
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
                                    If seen IsNot Nothing Then seen.Add(f.Text & "|" & MessageText(f) & "|" & Texts(f))
                                    f.DialogResult = DialogResult.Yes
                                Next
@@ -128,4 +146,63 @@ Module SignedIn
         t.Start()
         Return t
     End Function
+
+    ''' <summary>
+    ''' Does what opens a window of type T (a menu item or button, which shows it modal) and, once it
+    ''' shows, works it with steps, then closes it as a person would; a failure inside is rethrown.
+    ''' </summary>
+    Sub Within(Of T As Form)(open As Action, steps As Action(Of T))
+        Dim failure As Exception = Nothing, shown As Boolean
+        Dim tm As New Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing Then Return
+                                tm.Stop()
+                                shown = True
+                                Try
+                                    Application.DoEvents()
+                                    steps(f)
+                                Catch ex As Exception
+                                    failure = ex
+                                Finally
+                                    f.Close()
+                                    If f.Visible Then f.Hide()
+                                End Try
+                            End Sub
+        tm.Start()
+        Try
+            open()
+        Finally
+            tm.Stop()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Assert.True(shown, GetType(T).Name & " did not open")
+    End Sub
+
+    ''' <summary>Clicks a menu item, tool button or button of a form, as the user does.</summary>
+    Sub Click(f As Object, name As String)
+        Dim c = Member(f, name)
+        If TypeOf c Is ToolStripItem Then CType(c, ToolStripItem).PerformClick() Else CType(c, Button).PerformClick()
+    End Sub
+
+    ''' <summary>Presses a key in a control: its KeyDown, then its KeyUp.</summary>
+    Sub Press(c As Object, key As Keys)
+        Dim e As New KeyEventArgs(key)
+        For Each m In {"OnKeyDown", "OnKeyUp"}
+            GetType(Control).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types a value into a cell of a grid row, as the user does, and presses Enter.</summary>
+    Sub Cell(grid As DataGridView, row As Integer, col As Integer, value As Object)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        If grid.BeginEdit(True) AndAlso grid.EditingControl IsNot Nothing Then
+            grid.EditingControl.Text = CStr(value)
+            grid.EndEdit()
+        Else
+            grid.CurrentCell.Value = value
+        End If
+        Press(grid, Keys.Enter)
+    End Sub
 End Module

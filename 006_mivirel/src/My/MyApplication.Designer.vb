@@ -12,6 +12,8 @@ Namespace My
 
         Protected Overrides Sub OnCreateMainForm()
             Global.fensaro.GridBinding.Install()
+            ' Started on its own, as Fensaro's sign-in does: the warehouse database is "mivirel".
+            If Global.Fensaro.set_data.DatabaseNameAnbar = "" Then Global.Fensaro.set_data.DatabaseNameAnbar = "mivirel"
             Me.MainForm = Global.mivirel.Form_voroda
         End Sub
 
