@@ -1245,6 +1245,11 @@ CREATE TABLE [dbo].[sabt_asnad] (
 )
 GO
 
+-- The program's options, one row, as the database is made: the forms read Rows(0) of it (the
+-- asset receipt, the main window's start) and the start adds its further option columns.
+INSERT INTO dbo.sabt_asnad (forosh_ba_mojode_manfi, sarrasid_chek_m, sarrasid_chek_sh, mande_khals) VALUES (N'0', N'0', N'0', 0)
+GO
+
 CREATE TABLE [dbo].[sal_mali] (
     [code] numeric(18, 0) NULL,
     [name] nvarchar(200) NULL,

@@ -166,4 +166,41 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         End If
         Return True
     End Function
+
+    ''' <summary>
+    ''' Starts an asset receipt while none is open and the grid is empty, as the goods receipt does:
+    ''' its header and first line (with the next asset number) under the warehouse's next receipt
+    ''' number, which is then opened (TextBox1).
+    ''' </summary>
+    Private Sub insert()
+        If Trim(TextBox1.Text) <> "" Or DataGridView1.Rows.Count > 0 Then Exit Sub
+        Dim cmd As New SqlCommand("SELECT max(code_g) FROM g_anbar1 where noe='b' and " & shartsalmalideh & " code_a=@code_a", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox7.Text)))
+        Dim code As Integer = CInt(Val(cmd.ExecuteScalar() & "")) + 1
+        cmd.CommandText = "insert into g_anbar1 (salmali,code_g,code_a,date,sharh,noe) values (@salmali,@code_g,@code_a,@date,@sharh,'b')"
+        cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+        cmd.Parameters.AddWithValue("@code_g", code)
+        cmd.Parameters.AddWithValue("@date", Trim(TextBox2.Text))
+        cmd.Parameters.AddWithValue("@sharh", Trim(TextBox15.Text))
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "insert into g_anbar2 (salmali,code_g,code_a,r,tadad,mab_v,sh_darkhast,noe,sh_amval) values (@salmali,@code_g,@code_a,1,1,0,0,'b',@sh_amval)"
+        cmd.Parameters.AddWithValue("@sh_amval", max_shamval())
+        cmd.ExecuteNonQuery()
+        TextBox1.Text = code
+    End Sub
+
+    ' Enter on the description writes a new asset receipt and goes to its first line.
+    Private Sub TextBox15_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox15.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
+            Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        insert()
+        sabt1()
+        If DataGridView1.Rows.Count > 0 Then
+            Me.ActiveControl = DataGridView1
+            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(3)
+        End If
+    End Sub
 End Class

@@ -1,6 +1,6 @@
 ' The user's own base records of the year, as its definition screens (tested in DefinitionTests)
 ' leave them: the year, a warehouse, a goods group and an asset group with one item each, and two
-' accounts (a requester and a consumer).
+' accounts (a requester and a consumer, and an asset account).
 Module Records
     Public Const Anbar As Integer = 91
 
@@ -20,5 +20,6 @@ Module Records
         Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('2', '1', @p0, @p1, @p2, 21)", "میز", "عدد", CInt(Year))
         Sql("insert into hasab_moein (code1, code2, name2, salmali) values (101, '1', @p0, @p1)", "واحد فنی", CInt(Year))
         Sql("insert into hasab_moein (code1, code2, name2, salmali) values (101, '2', @p0, @p1)", "واحد خدمات", CInt(Year))
+        Sql("insert into hasab_moein (code1, code2, name2, salmali) values (102, '1', @p0, @p1)", "اثاثیه اداری", CInt(Year))
     End Sub
 End Module

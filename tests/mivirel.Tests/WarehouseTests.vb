@@ -80,4 +80,89 @@ Public Class WarehouseTests
         Assert.Equal(0, CInt(Sql("select count(*) from g_anbar1 where salmali=@p0", CInt(Year))))
         Assert.Equal(0, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0", CInt(Year))))
     End Sub
+
+    ''' <summary>Writes an asset receipt of one desk bought on purchase request 7, through its window.</summary>
+    Private Shared Sub AssetReceipt()
+        Within(Of Form_Gabz_Anbar_riyali_amvalSanad1)(Sub() Item(Main, "قبضاموالToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "TextBox2", "1402/05/02")
+                SetText(f, "TextBox15", "خرید میز")
+                Press(Member(f, "TextBox15"), Keys.Enter)
+                Cell(Grid(f), 0, 3, "21")
+                Cell(Grid(f), 0, 5, 7)
+                Cell(Grid(f), 0, 9, 1)
+                Cell(Grid(f), 0, 10, 800000)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AssetReceiptIsWrittenAndRegisteredWithItsAssetNumber()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            AssetReceipt()
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and noe='b' and code_g=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and noe='b' and code_g=1", CInt(Year))))
+        Assert.Equal(800000, CInt(Sql("select mab_v from g_anbar2 where salmali=@p0 and noe='b' and code_k=21 and sh_amval>0", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub AssetOfAnAssetReceiptIsIssuedToAUnit()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            AssetReceipt()
+            Dim amval = CInt(Sql("select sh_amval from g_anbar2 where salmali=@p0 and noe='b'", CInt(Year)))
+            Within(Of Form_Havale_Anbar_riyali_amval)(Sub() Item(Main, "حوالهاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/03")
+                    SetText(f, "TextBox3", "تحویل میز")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, amval)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 8, 1)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='b' and code_h=1", CInt(Year))), String.Join(" / ", seen))
+        ' The desk, from asset receipt 1, goes to the unit (account 101/1) under the asset account 102/1.
+        Assert.Equal(1, CInt(Sql("select sh_gabz from havale_a2 where salmali=@p0 and noe='b' and code_h=1 and code_m_t=1 and code_m_m=1", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub GoodsIssueIsWrittenAndRegisteredWithItsTotal()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_Havale_Anbar_riyali)(Sub() Item(Main, "حوالهانبارریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/10")
+                    SetText(f, "TextBox3", "مصرف تعمیرات")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, "11")
+                    Cell(Grid(f), 0, 5, 1)
+                    Cell(Grid(f), 0, 7, 1)
+                    Cell(Grid(f), 0, 10, 3)
+                    Cell(Grid(f), 0, 11, 2500)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(7500, CInt(Sql("select sum_k from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))))
+    End Sub
 End Class
