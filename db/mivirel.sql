@@ -952,23 +952,25 @@ CREATE TABLE [dbo].[mablag_kala] (
 )
 GO
 
+-- Columns in the order the load from last year (Form_mojode_aval_dorea_r1.ToolStripButton10)
+-- fills a copy of this table's rows by position before it bulk-copies them back.
 CREATE TABLE [dbo].[mojode_aval_dore] (
     [salmali] int NULL,
     [code] numeric(18, 0) NULL,
     [Date] char(10) NULL,
     [code_a] char(10) NULL,
     [r] int NULL,
-    [name_k] nvarchar(200) NULL,
     [code_k] int NULL DEFAULT ((0)),
-    [falag] char(1) NULL,
-    [code_k_g] int NULL DEFAULT ((0)),
-    [code_k_k] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(200) NULL,
     [vahad] nvarchar(50) NULL,
-    [name_a] nvarchar(200) NULL,
     [tadad] float NULL DEFAULT ((0)),
     [mablag_v] nvarchar(50) NULL,
     [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
-    [Sabt] bit NULL DEFAULT ((0))
+    [name_a] nvarchar(200) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [code_k_g] int NULL DEFAULT ((0)),
+    [code_k_k] int NULL DEFAULT ((0))
 )
 GO
 

@@ -90,10 +90,11 @@ Partial Public Class Form_anbargardani
         End If
     End Sub
 
-    ''' <summary>Writes line 1 of list TextBox1 (a new number when it is blank) and opens the list.</summary>
-    Private Sub insert1()
+    ''' <summary>Writes line r of list TextBox1 (a new number when it is blank) and opens the list.</summary>
+    Private Sub insert1(Optional ByVal r As Integer = 1)
         Dim code As String = If(Trim(TextBox1.Text) = "", CStr(max_code()), Trim(TextBox1.Text))
-        Dim cmd As SqlCommand = cmd_n("insert into " & namedatabase & " (salmali,code,date,code_a,name_a,r,falag,Sabt) values (@salmali2,@code,@date,@code_a,@name_a,1,'1',0)", code)
+        Dim cmd As SqlCommand = cmd_n("insert into " & namedatabase & " (salmali,code,date,code_a,name_a,r,falag,Sabt) values (@salmali2,@code,@date,@code_a,@name_a,@r,'1',0)", code)
+        cmd.Parameters.AddWithValue("@r", r)
         cmd.Parameters.AddWithValue("@salmali2", Form_main.TextBox5.Text)
         cmd.Parameters.AddWithValue("@date", Trim(TextBox2.Text))
         cmd.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
@@ -103,4 +104,41 @@ Partial Public Class Form_anbargardani
         If Trim(TextBox1.Text) <> code Then TextBox1.Text = code
         db_show()
     End Sub
+
+    ''' <summary>
+    ''' Enter in the grid, as in the opening balances (Form_mojode_aval_dorea_r1): on the item code
+    ''' it names the item with its unit and codes; the line is saved and the totals shown; on the
+    ''' unit amount of a last line that has an item the next line is added.
+    ''' </summary>
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode <> Keys.Enter OrElse DataGridView1.CurrentRow Is Nothing OrElse Val(TextBox10.Text) <> 0 Then Exit Sub
+        Dim satr As Integer = DataGridView1.CurrentCell.RowIndex, sotun As Integer = DataGridView1.CurrentCell.ColumnIndex
+        If sotun = 1 AndAlso Not kala_satr(DataGridView1.CurrentRow.Cells) Then Exit Sub
+        sabt2()
+        Dim akhar As Boolean = sotun = 5 And satr = DataGridView1.Rows.Count - 1 And Trim(DataGridView1.CurrentRow.Cells(1).Value & "") <> ""
+        If akhar Then insert1(DataGridView1.Rows.Count + 1) Else db_show()
+        e.Handled = True
+        If akhar Then satr += 1 : sotun = 0
+        DataGridView1.CurrentCell = DataGridView1.Rows(Math.Min(satr, DataGridView1.Rows.Count - 1)).Cells(Math.Min(sotun + 1, 5))
+    End Sub
+
+    ''' <summary>Fills a line's name, unit and group/item codes from the item code in its cell 1.</summary>
+    Private Function kala_satr(ByVal c As DataGridViewCellCollection) As Boolean
+        Dim cmd As New SqlCommand("SELECT name2,vahad,code1,code2 FROM kala where salmali=@salmali and ltrim(rtrim(code1))+ltrim(rtrim(code2))=@code", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        cmd.Parameters.AddWithValue("@code", Trim(c(1).Value & ""))
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(cmd)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count <> 1 Then
+            Pmsgbox.ShowMessage(1, "کد کالا موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
+        End If
+        c(2).Value = Trim(dt.Rows(0)("name2").ToString)
+        c(3).Value = Trim(dt.Rows(0)("vahad").ToString)
+        c(7).Value = Val(dt.Rows(0)("code1").ToString)
+        c(8).Value = Val(dt.Rows(0)("code2").ToString)
+        Return True
+    End Function
 End Class

@@ -6,6 +6,12 @@ Partial Public Class Form_kardaks_kalaa1
     ' the kinds that take stock out of the warehouse.
     Private Shared ReadOnly NoeKhoroj As Integer() = {6, 7, 8, 9, 10, 16}
 
+    ''' <summary>
+    ''' The fiscal year whose card is built; empty for the year shown (codesalmali). Loading the
+    ''' opening balances from last year (Form_mojode_aval_dorea_r1) builds last year's cards.
+    ''' </summary>
+    Public salmali As String = ""
+
     ''' <summary>Clears what the previous item left so the next card starts empty.</summary>
     Public Sub new1()
         TextBox1.Text = "" : TextBox4.Text = "" : TextBox6.Text = "" : TextBox7.Text = ""
@@ -14,6 +20,7 @@ Partial Public Class Form_kardaks_kalaa1
         st1 = "" : st2 = "" : st3 = "" : st4 = ""
         NoeKalaAsli = 0
         showprint = False
+        salmali = ""
     End Sub
 
     ''' <summary>
@@ -22,10 +29,11 @@ Partial Public Class Form_kardaks_kalaa1
     ''' the closing quantity, unit value and total in t_m, m_v_m and m_k_m.
     ''' </summary>
     Public Sub kardaks()
+        Dim sal As String = If(salmali <> "", salmali, codesalmali)
         Dim tarikh As String = Trim(TextBox13.Text)
         If tarikh = "" Then tarikh = "9999/99/99"
         Dim cmd As New SqlCommand(" select code_f,r,Expr2,date,tadad,mablag_vahad from kardaks_kala where salmali=@salmali and code_a=@code_a and code_k_g=@code_k_g and code_k_k=@code_k_k and date<=@date order by date,Expr2,code_f,r", Form_voroda.con)
-        cmd.Parameters.AddWithValue("@salmali", Val(codesalmali))
+        cmd.Parameters.AddWithValue("@salmali", Val(sal))
         cmd.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
         cmd.Parameters.AddWithValue("@code_k_g", Val(c_g_k))
         cmd.Parameters.AddWithValue("@code_k_k", Val(c_m_k))
@@ -54,7 +62,7 @@ Partial Public Class Form_kardaks_kalaa1
                 mojodi += tadad : arzesh += tadad * g_v
             End If
             Dim sabt As New SqlCommand(" insert into kardaks (salmali,code_f,r,noe,date,code_a,code_k_g,code_k_k,t_v,g_v,g_v_k,t_s,g_s_v,g_s_k,t_m,g_m_v,g_m_k,Kala) values (@salmali,@code_f,@r,@noe,@date,@code_a,@code_k_g,@code_k_k,@t_v,@g_v,@g_v_k,@t_s,@g_s_v,@g_s_k,@t_m,@g_m_v,@g_m_k,@Kala)", Form_voroda.con)
-            sabt.Parameters.AddWithValue("@salmali", Val(codesalmali))
+            sabt.Parameters.AddWithValue("@salmali", Val(sal))
             sabt.Parameters.AddWithValue("@code_f", Val(row("code_f").ToString))
             sabt.Parameters.AddWithValue("@r", Val(row("r").ToString))
             sabt.Parameters.AddWithValue("@noe", noe.ToString)

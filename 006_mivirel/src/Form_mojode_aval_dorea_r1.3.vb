@@ -108,6 +108,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
                                         Form_kardaks_kalaa1.c_g_k = Val(dt_kala1.Rows(i)(1).ToString)
                                         Form_kardaks_kalaa1.c_m_k = Val(dt_kala1.Rows(i)(2).ToString)
 
+                                        Form_kardaks_kalaa1.salmali = CStr(salmali_gabli)
                                         Form_kardaks_kalaa1.kardaks()
                                         ' Rows with a zero balance are skipped. t_m and m_v_m are
                                         ' compared after rounding to 2 decimals, so 0.004 counts

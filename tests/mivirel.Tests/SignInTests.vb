@@ -21,7 +21,7 @@ Public Class SignInTests
         Connect()
         SeedUser(901, "pw901")
         Sql("delete from sal_mali where code=@p0", 9901)
-        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, @p1, @p2, @p3)", 9901, "1499", "1499/01/01", "1499/12/29")
+        Sql("insert into sal_mali (code, name, shoro, payan, code_dy) values (@p0, @p1, @p2, @p3, '')", 9901, "1499", "1499/01/01", "1499/12/29")
         Dim v = Voroda
         ' Typing the code looks the name up (TextChanged): start from an empty box, as another test may have left 901 in it.
         SetText(v, "TextBox3", "")

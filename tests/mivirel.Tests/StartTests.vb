@@ -24,6 +24,9 @@ Public Class StartTests
                                          Sub(f) database = If(Voroda.con.State = ConnectionState.Open, Voroda.con.Database, "closed"))
         Finally
             main.Dispose()
+            ' The next test starts from a sign-in of its own (Fensaro's window upgrades the warehouse
+            ' database as it shows; the program's main window upgrades it again after its sign-in).
+            Forget("Form_voroda")
         End Try
         Assert.Equal("mivirel", database)
     End Sub

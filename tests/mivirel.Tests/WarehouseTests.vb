@@ -165,4 +165,80 @@ Public Class WarehouseTests
         Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))), String.Join(" / ", seen))
         Assert.Equal(7500, CInt(Sql("select sum_k from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))))
     End Sub
+
+    <Fact>
+    Public Sub StockCountListNamesItsGoodsAndIsRegisteredWithoutItsEmptyLine()
+        Records.Base()
+        Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_anbargardani)(Sub() Item(Main, "لیستانبارکردانیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/12/29")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 5)
+                    Cell(Grid(f), 0, 5, 2400)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select Sabt from anbargardanik where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(1, CInt(Sql("select count(*) from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
+        Assert.Equal("سیمان", Sql("select name_k from anbargardanik where salmali=@p0 and code=1 and tadad=5 and mablag_k=12000 and code_k_g=1 and code_k_k=1", CInt(Year)))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesAreWrittenAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 10)
+                    Cell(Grid(f), 0, 5, 2000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select Sabt from mojode_aval_dore where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(20000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code=1 and code_k=11 and tadad=10", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesLoadLastYearsClosingStock()
+        Records.Base(900, "1401")
+        Records.Base()
+        ClearDocuments()
+        Sql("delete from g_anbar1 where salmali=900")
+        Sql("delete from g_anbar2 where salmali=900")
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            ' Last year: a receipt of 4 bags at 2,500.
+            ChooseYear(900)
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            ' This year, as the sign-in shows it: the opening balances of the warehouse, loaded from last year.
+            Connect()
+            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Click(f, "ToolStripButton10")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(10000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code_a=@p1 and code_k=11 and tadad=4", CInt(Year), CStr(Anbar))))
+    End Sub
 End Class
