@@ -17,7 +17,8 @@ Partial Public Class Form_DarkhastKharid1
     End Function
 
     ''' <summary>
-    ''' Opens request t1: loads it when its header exists, else writes the header (falag 1).
+    ''' Opens request t1: loads it when its header exists, else writes the header (falag 1) and its
+    ''' first line.
     ''' TextBox22 then holds the number this form has open.
     ''' </summary>
     Private Sub insert1_aval()
@@ -39,6 +40,12 @@ Partial Public Class Form_DarkhastKharid1
             CmdAdd.Parameters.AddWithValue("@DateHavale", Trim(th.Text))
             CmdAdd.ExecuteNonQuery()
             TextBox22.Text = Trim(t1.Text)
+            ' Its first, empty line, which insert2 then follows.
+            CmdAdd = New SqlCommand("insert into Darkhastkharid2(salmali,code_g,r,tadad,mab_v)values(@salmali,@code_g,1,0,0)", Form_voroda.con)
+            CmdAdd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+            CmdAdd.Parameters.AddWithValue("@code_g", Val(t1.Text))
+            CmdAdd.ExecuteNonQuery()
+            db_show()
         Catch ex As Exception
         End Try
     End Sub

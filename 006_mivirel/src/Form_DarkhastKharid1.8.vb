@@ -96,8 +96,8 @@ Partial Public Class Form_DarkhastKharid1
 
 
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyUp
-        ' This reloads on every key release while t1 is not blank.
-        If Trim(t1.Text) <> "" Then
+        ' Enter in a non-empty t1 opens the request, or writes it when it is new (insert1_aval).
+        If e.KeyCode = Keys.Enter And Trim(t1.Text) <> "" Then
             insert1_aval()
 
         End If

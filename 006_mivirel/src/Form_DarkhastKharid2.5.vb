@@ -139,8 +139,8 @@ Partial Public Class Form_DarkhastKharid2
     End Sub
 
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyUp
-        ' Every key release in a non-empty t1 reloads through insert1_aval.
-        If Trim(t1.Text) <> "" Then insert1_aval()
+        ' Enter in a non-empty t1 opens the request, or writes it when it is new (insert1_aval).
+        If e.KeyCode = Keys.Enter And Trim(t1.Text) <> "" Then insert1_aval()
     End Sub
     Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' Function keys: F4 sabt_a, F5 del, F2 ne, F8 b_sabt, F6 print.

@@ -24,10 +24,17 @@ Partial Public Class Form_DarkhastKharid2
     Dim Code1M As Integer
     Dim Code2M As Integer
     ''' <summary>
-    ''' Inserts the request header with falag 1. If the insert fails, the error is swallowed and
-    ''' TextBox22 keeps its old value, so sabt1 and sabt2 will not treat this code as saved.
+    ''' Opens request t1 when its header exists (as its twin Form_DarkhastKharid1 does); else
+    ''' inserts the header with falag 1 and its first line. If the insert fails, the error is
+    ''' swallowed and TextBox22 keeps its old value, so sabt1 and sabt2 will not treat this code as
+    ''' saved.
     ''' </summary>
     Private Sub insert1_aval()
+        If Val(objDbfunctions.FunQry("SELECT count(*) FROM Darkhastkharid1 where code_g=" & Val(t1.Text) & " and salmali='" & Replace(codesalmali, "'", "''") & "'", ClsFunction.DataType.Int32) & "") > 0 Then
+            TextBox22.Text = Trim(t1.Text)
+            db_show1()
+            Exit Sub
+        End If
         Dim CmdAdd As New SqlClient.SqlCommand
         CmdAdd.Connection = Form_voroda.con
         CmdAdd.CommandText = "insert into Darkhastkharid1(salmali,code_g,date,falag,sharh,DateHavale)values(@salmali,@code_g,@date,@falag,@sharh,@DateHavale)"
@@ -42,9 +49,19 @@ Partial Public Class Form_DarkhastKharid2
             ' TextBox22 holds the code that was inserted. sabt1 and sabt2 only write while t1
             ' still matches it.
             TextBox22.Text = Trim(t1.Text)
+            satr_aval()
         Catch ex As Exception
         End Try
     End Sub
+    ''' <summary>Writes the first, empty line of a new request, which insert2 then follows.</summary>
+    Private Sub satr_aval()
+        Dim CmdAdd As New SqlClient.SqlCommand("insert into Darkhastkharid2(salmali,code_g,r,tadad,mab_v)values(@salmali,@code_g,1,0,0)", Form_voroda.con)
+        CmdAdd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+        CmdAdd.Parameters.AddWithValue("@code_g", Val(t1.Text))
+        CmdAdd.ExecuteNonQuery()
+        db_show()
+    End Sub
+
     Private Sub insert2()
         ' A blank item row is added only when the request is not yet marked in TextBox10 (Val of
         ' empty text is 0) and the cursor is on column 9 of the last row. That row also needs an

@@ -1,5 +1,5 @@
 ' The user's own base records of a year, as its definition screens (tested in DefinitionTests)
-' leave them: the year, a warehouse, a goods group and an asset group with one item each, and
+' leave them: the year, a warehouse, a goods, an asset and a services group with one item each, and
 ' accounts (a requester and a consumer, and an asset account).
 Module Records
     Public Const Anbar As Integer = 91
@@ -18,6 +18,8 @@ Module Records
         Sql("insert into groh_kala (code, name, salmali, amval, khadamat) values (2, @p0, @p1, 1, 0)", "اثاثیه", salmali)
         Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('1', '1', @p0, @p1, @p2, 11)", "سیمان", "کیسه", salmali)
         Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('2', '1', @p0, @p1, @p2, 21)", "میز", "عدد", salmali)
+        Sql("insert into groh_kala (code, name, salmali, amval, khadamat) values (3, @p0, @p1, 0, 1)", "خدمات", salmali)
+        Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('3', '1', @p0, @p1, @p2, 31)", "تعمیر موتورخانه", "مورد", salmali)
         Sql("insert into hasab_moein (code1, code2, name2, salmali) values (101, '1', @p0, @p1)", "واحد فنی", salmali)
         Sql("insert into hasab_moein (code1, code2, name2, salmali) values (101, '2', @p0, @p1)", "واحد خدمات", salmali)
         Sql("insert into hasab_moein (code1, code2, name2, salmali) values (102, '1', @p0, @p1)", "اثاثیه اداری", salmali)

@@ -72,8 +72,12 @@ Module SignedIn
     ''' <summary>Shows a form as its menu does, so that its grids bind (GridBinding) and its Shown runs.</summary>
     Sub Display(f As Form)
         f.Show()
+        Idle()
+    End Sub
+
+    ''' <summary>The idle moment of the program's message loop, when GridBinding takes up the new form's grids.</summary>
+    Sub Idle()
         Application.DoEvents()
-        ' The idle moment of the program's message loop, when GridBinding takes up the new form's grids.
         GetType(Global.fensaro.GridBinding).GetMethod("HookOpenForms", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {Nothing, EventArgs.Empty})
     End Sub
 
@@ -160,7 +164,7 @@ Module SignedIn
                                 tm.Stop()
                                 shown = True
                                 Try
-                                    Application.DoEvents()
+                                    Idle()
                                     steps(f)
                                 Catch ex As Exception
                                     failure = ex
