@@ -38,30 +38,34 @@ Public Class RequestTests
         Assert.Contains("{DarkastAnbar.code_g}=1", printed)
     End Sub
 
+    ''' <summary>Writes and registers purchase request 22 (5 bags of item 11) through its window, its number typed key by key.</summary>
+    Friend Shared Sub PurchaseRequest()
+        Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
+        Sql("delete from Darkhastkharid2 where salmali=@p0", CInt(Year))
+        Within(Of Form_DarkhastKharid2)(Sub() Item(Main, "درخواستخریدToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "t2", "1402/06/01")
+                SetText(f, "t3", "1011")
+                SetText(f, "t5", "1012")
+                SetText(f, "t1", "2")
+                Press(Member(f, "t1"), Keys.D2)
+                SetText(f, "t1", "22")
+                Press(Member(f, "t1"), Keys.D2)
+                Press(Member(f, "t1"), Keys.Enter)
+                Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
+                Cell(grid, 0, 3, "11")
+                Cell(grid, 0, 6, 5)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub PurchaseRequestIsWrittenUnderTheNumberTypedAndRegistered()
         Records.Base()
-        Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
-        Sql("delete from Darkhastkharid2 where salmali=@p0", CInt(Year))
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Within(Of Form_DarkhastKharid2)(Sub() Item(Main, "درخواستخریدToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "t2", "1402/06/01")
-                    SetText(f, "t3", "1011")
-                    SetText(f, "t5", "1012")
-                    ' The number is typed key by key, then Enter.
-                    SetText(f, "t1", "2")
-                    Press(Member(f, "t1"), Keys.D2)
-                    SetText(f, "t1", "22")
-                    Press(Member(f, "t1"), Keys.D2)
-                    Press(Member(f, "t1"), Keys.Enter)
-                    Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
-                    Cell(grid, 0, 3, "11")
-                    Cell(grid, 0, 6, 5)
-                    Click(f, "SaveToolStripButton")
-                End Sub)
+            PurchaseRequest()
         Finally
             t.Stop()
         End Try
@@ -70,27 +74,32 @@ Public Class RequestTests
         Assert.Equal(5, CInt(Sql("select tadad from Darkhastkharid2 where salmali=@p0 and code_g=22 and code_k='11'", CInt(Year))))
     End Sub
 
+    ''' <summary>Writes and registers work request 1 (2 x service 31 at 150,000) through its window.</summary>
+    Friend Shared Sub WorkRequest()
+        Sql("delete from DarkastKar1 where salmali=@p0", CInt(Year))
+        Sql("delete from DarkastKar2 where salmali=@p0", CInt(Year))
+        Within(Of Form_DarkhastKar1)(Sub() Item(Main, "درخواستکارToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "TextBox2", "1402/07/01")
+                SetText(f, "t3", "1011")
+                SetText(f, "t5", "1012")
+                SetText(f, "TextBox15", "تعمیرات زمستانی")
+                Press(Member(f, "TextBox15"), Keys.Enter)
+                Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
+                Cell(grid, 0, 1, "31")
+                Cell(grid, 0, 4, 2)
+                Cell(grid, 0, 8, 150000)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub WorkRequestIsWrittenWithItsServiceAndRegistered()
         Records.Base()
-        Sql("delete from DarkastKar1 where salmali=@p0", CInt(Year))
-        Sql("delete from DarkastKar2 where salmali=@p0", CInt(Year))
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Within(Of Form_DarkhastKar1)(Sub() Item(Main, "درخواستکارToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "TextBox2", "1402/07/01")
-                    SetText(f, "t3", "1011")
-                    SetText(f, "t5", "1012")
-                    SetText(f, "TextBox15", "تعمیرات زمستانی")
-                    Press(Member(f, "TextBox15"), Keys.Enter)
-                    Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
-                    Cell(grid, 0, 1, "31")
-                    Cell(grid, 0, 4, 2)
-                    Cell(grid, 0, 8, 150000)
-                    Click(f, "SaveToolStripButton")
-                End Sub)
+            WorkRequest()
         Finally
             t.Stop()
         End Try
@@ -98,5 +107,36 @@ Public Class RequestTests
         Assert.Equal("تعمیرات زمستانی", Sql("select sharh from DarkastKar1 where salmali=@p0 and code_g=1 and Code2M=2", CInt(Year)))
         Assert.Equal(300000, CInt(Sql("select mab_k from DarkastKar where salmali=@p0 and code_g=1 and name2=@p1 and tadad=2", CInt(Year), "تعمیر موتورخانه")))
         Assert.Equal(1, CInt(Sql("select count(*) from DarkastKar2 where salmali=@p0 and code_g=1", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub HandoverLineTakesItsWorkRequestFromThePicker()
+        Records.Base()
+        Sql("delete from SoratjalaseTahvil1 where salmali=@p0", CInt(Year))
+        Sql("delete from SoratjalaseTahvil2 where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            WorkRequest()
+            ' The handover item opens the minutes on the year's one warehouse.
+            Within(Of Form_SoratjalaseTahvil)(Sub() Item(Main, "صToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/07/10")
+                    SetText(f, "TextBox15", "تحویل تعمیرات")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
+                    grid.CurrentCell = grid.Rows(0).Cells(1)
+                    Within(Of Form_entakhab_DarkhatKar)(Sub() Press(grid, Keys.F1),
+                        Sub(p)
+                            Dim list = CType(Member(p, "DataGridView1"), DataGridView)
+                            list.CurrentCell = list.Rows(0).Cells(0)
+                            Press(list, Keys.Enter)
+                        End Sub)
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(CStr(Anbar), Sql("select code_a from SoratjalaseTahvil1 where salmali=@p0", CInt(Year)).ToString().Trim())
+        Assert.Equal(2, CInt(Sql("select tadad from SoratjalaseTahvil2 where salmali=@p0 and code_gKh=1 and rKh=1 and code_k=31", CInt(Year))))
     End Sub
 End Class

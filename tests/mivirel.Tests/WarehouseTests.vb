@@ -58,6 +58,37 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub GoodsReceiptLineTakesItsPurchaseRequestFromThePicker()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            RequestTests.PurchaseRequest()
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/06/05")
+                    SetText(f, "TextBox15", "خرید طبق درخواست")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Grid(f).CurrentCell = Grid(f).Rows(0).Cells(1)
+                    Within(Of Form_entakhab_DarkhatA)(Sub() Press(Grid(f), Keys.F1),
+                        Sub(p)
+                            Dim list = CType(Member(p, "GridEX1"), DataGridView)
+                            list.CurrentCell = list.Rows(0).Cells(0)
+                            Press(list, Keys.Enter)
+                        End Sub)
+                    Cell(Grid(f), 0, 9, 2600)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and noe='a' and code_g=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(13000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and noe='a' and code_g=1", CInt(Year))))
+        Assert.Equal(5, CInt(Sql("select tadad from g_anbar2 where salmali=@p0 and noe='a' and code_gKh=22 and rKh=1 and code_k=11", CInt(Year))))
+    End Sub
+
+    <Fact>
     Public Sub ARegisteredReceiptIsNotDeletedUntilItIsTakenBack()
         Records.Base()
         ClearDocuments()
