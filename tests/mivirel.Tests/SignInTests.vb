@@ -83,4 +83,38 @@ Public Class SignInTests
             Connect()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub NewUserOfTheUserScreenSignsInWithTheRightsANewUserGets()
+        Connect()
+        Sql("delete from vorod where code=905")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of mivirel.Form_tarif_karbar_a)(Sub() Run(Main, "tarif_karbar_Click", Nothing, EventArgs.Empty),
+                Sub(f)
+                    SetText(f, "TextBox1", "905")
+                    SetText(f, "TextBox2", "کاربر جدید")
+                    SetText(f, "TextBox3", "pw905")
+                    Click(f, "ButtonSave")
+                End Sub)
+            Main.Hide()
+            Item(Main, "حوالهانبارمقداریToolStripMenuItem1").Enabled = True
+            Dim v = Voroda
+            SetText(v, "TextBox3", "905")
+            SetText(v, "TextBox2", "wrong")
+            Run(v, "ButtonX1_Click", Nothing, EventArgs.Empty)
+            Assert.False(Main.Visible)
+            SetText(v, "TextBox2", "pw905")
+            Run(v, "ButtonX1_Click", Nothing, EventArgs.Empty)
+            Application.DoEvents()
+            Assert.True(Main.Visible, String.Join(" / ", seen))
+            Assert.Contains(seen, Function(s) s.Contains("لطفا اطلاعات را صحیح وارد کنید"))
+            Assert.True(Item(Main, "حوالهانبارمقداریToolStripMenuItem1").Enabled)
+        Finally
+            t.Stop()
+            Main.Hide()
+            Connect()
+        End Try
+    End Sub
 End Class
