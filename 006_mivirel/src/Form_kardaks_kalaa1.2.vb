@@ -99,3 +99,78 @@ Partial Public Class Form_kardaks_kalaa1
         kardaks()
     End Sub
 End Class
+
+Partial Public Class Form_kardaks_kalaa1
+
+    ''' <summary>A card a document built and asked to show (showprint) is shown as it stands.</summary>
+    Private Sub Form_kardaks_kalaa1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If showprint Then db_show()
+    End Sub
+
+    ''' <summary>Names the warehouse typed in TextBox6.</summary>
+    Private Sub TextBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged
+        Dim cmd As New SqlCommand("SELECT name FROM anbar where code=@code and salmali=@salmali", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@code", Val(TextBox6.Text))
+        cmd.Parameters.AddWithValue("@salmali", Val(codesalmali))
+        TextBox11.Text = Trim(cmd.ExecuteScalar() & "")
+    End Sub
+
+    ''' <summary>Takes the item typed in TextBox7 (code1 followed by code2): its codes and name.</summary>
+    Private Sub TextBox7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox7.TextChanged
+        Dim da As New SqlDataAdapter("SELECT code1,code2,name2 FROM kala where salmali=@salmali and ltrim(rtrim(code1))+ltrim(rtrim(code2))=@code", Form_voroda.con)
+        da.SelectCommand.Parameters.AddWithValue("@salmali", Val(codesalmali))
+        da.SelectCommand.Parameters.AddWithValue("@code", Trim(TextBox7.Text))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        If dt.Rows.Count <> 1 Then Exit Sub
+        c_g_k = Trim(dt.Rows(0)("code1").ToString)
+        c_m_k = Trim(dt.Rows(0)("code2").ToString)
+        TextBox10.Text = Trim(dt.Rows(0)("name2").ToString)
+    End Sub
+
+    Private Sub TextBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox6.KeyDown
+        If e.KeyCode = Keys.F1 Then Form_entakhab_anbar_a1.ShowDialog()
+    End Sub
+
+    Private Sub TextBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox7.KeyDown
+        If e.KeyCode = Keys.F1 Then Form_select_kalaa.ShowDialog()
+    End Sub
+
+    ''' <summary>Show: builds the chosen item's card and shows it.</summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        NoeKalaAsli = ComboBox5.SelectedIndex
+        kardaks()
+        db_show()
+    End Sub
+
+    ''' <summary>The card's lines (table kardaks) in the grid.</summary>
+    Private Function db_show() As DataTable
+        Dim da As New SqlDataAdapter("SELECT noe,date,code_f,t_v,g_v,g_v_k,t_s,g_s_v,g_s_k,t_m,g_m_v,g_m_k,code_a,code_k_g,code_k_k FROM kardaks where code_a=@code_a and code_k_g=@code_k_g and code_k_k=@code_k_k order by IdRadif", Form_voroda.con)
+        da.SelectCommand.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
+        da.SelectCommand.Parameters.AddWithValue("@code_k_g", Val(c_g_k))
+        da.SelectCommand.Parameters.AddWithValue("@code_k_k", Val(c_m_k))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        DataGridView1.DataSource = dt
+        Return dt
+    End Function
+
+    ''' <summary>Print: the card as the report kardekes_kala, with the warehouse, item and dates.</summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim report As New kardekes_kala
+        rep_set.seting(report, "", "", "", "")
+        report.SetDataSource(db_show())
+        report.SetParameterValue("code_a", Trim(TextBox6.Text))
+        report.SetParameterValue("name_a", Trim(TextBox11.Text))
+        report.SetParameterValue("code_k", Trim(TextBox7.Text))
+        report.SetParameterValue("name_k", Trim(TextBox10.Text))
+        report.SetParameterValue("date_as", "")
+        report.SetParameterValue("date_ta", Trim(TextBox13.Text))
+        report.SetParameterValue("code", Trim(TextBox4.Text))
+        report.SetParameterValue("name", Trim(TextBox1.Text))
+        report.SetParameterValue("NoeK", NoeKalaAsli)
+        report.RecordSelectionFormula = "{kardaks.code_a}=" & Val(TextBox6.Text) & " and {kardaks.code_k_g}=" & Val(c_g_k) & " and {kardaks.code_k_k}=" & Val(c_m_k)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = report
+        Form_gozaresh.ShowDialog()
+    End Sub
+End Class

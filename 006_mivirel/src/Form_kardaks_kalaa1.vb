@@ -1,17 +1,25 @@
 ''' <summary>
-''' Form_kardaks_kalaa1: a form other forms open; it holds the controls and values they set and read.
+''' The stock card (کاردکس کالا) of one item in one warehouse, up to a date: the menu opens it to
+''' choose warehouse (TextBox6, F1 picks; its name in TextBox11), item (TextBox7, its code1 and
+''' code2; F1 picks; its name in TextBox10), date (TextBox13) and goods or assets (ComboBox5), then
+''' Show builds the card (kardaks) into the grid and Print hands it to the report kardekes_kala.
+''' The documents build an item's card themselves (kardaks, BazsaziKala, BazsaziAmval) and, with
+''' showprint, open this window on it.
 ''' </summary>
 Partial Public Class Form_kardaks_kalaa1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TextBox6 As TextBox
-    Friend WithEvents TextBox13 As TextBox
-    Friend WithEvents TextBox4 As TextBox
-    Friend WithEvents TextBox11 As TextBox
-    Friend WithEvents TextBox7 As TextBox
-    Friend WithEvents TextBox10 As TextBox
-    Friend WithEvents TextBox1 As TextBox
-    Friend WithEvents ComboBox5 As ComboBox
+    Friend WithEvents TextBox6 As New TextBox
+    Friend WithEvents TextBox11 As New TextBox With {.ReadOnly = True}
+    Friend WithEvents TextBox7 As New TextBox
+    Friend WithEvents TextBox10 As New TextBox With {.ReadOnly = True}
+    Friend WithEvents TextBox13 As New TextBox
+    Friend WithEvents TextBox4 As New TextBox
+    Friend WithEvents TextBox1 As New TextBox With {.ReadOnly = True}
+    Friend WithEvents ComboBox5 As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents Button1 As New Button With {.Text = "نمایش"}
+    Friend WithEvents Button2 As New Button With {.Text = "چاپ"}
+    Friend WithEvents DataGridView1 As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .Dock = DockStyle.Fill}
     Public c_g_k As String = ""
     Public c_m_k As String = ""
     Public t_m As Double
@@ -25,36 +33,20 @@ Partial Public Class Form_kardaks_kalaa1
     Public st4 As String = ""
 
     Public Sub New()
-        Dim flow As New FlowLayoutPanel
-        flow.Dock = DockStyle.Fill
-        flow.AutoScroll = True
-        TextBox6 = New TextBox
-        TextBox6.Name = "TextBox6"
-        flow.Controls.Add(TextBox6)
-        TextBox13 = New TextBox
-        TextBox13.Name = "TextBox13"
-        flow.Controls.Add(TextBox13)
-        TextBox4 = New TextBox
-        TextBox4.Name = "TextBox4"
-        flow.Controls.Add(TextBox4)
-        TextBox11 = New TextBox
-        TextBox11.Name = "TextBox11"
-        flow.Controls.Add(TextBox11)
-        TextBox7 = New TextBox
-        TextBox7.Name = "TextBox7"
-        flow.Controls.Add(TextBox7)
-        TextBox10 = New TextBox
-        TextBox10.Name = "TextBox10"
-        flow.Controls.Add(TextBox10)
-        TextBox1 = New TextBox
-        TextBox1.Name = "TextBox1"
-        flow.Controls.Add(TextBox1)
-        ComboBox5 = New ComboBox
-        ComboBox5.Name = "ComboBox5"
-        flow.Controls.Add(ComboBox5)
-        Controls.Add(flow)
+        Dim bala As New TableLayoutPanel With {.Dock = DockStyle.Top, .Height = 120, .ColumnCount = 6}
+        ComboBox5.Items.AddRange(New Object() {"کالا", "اموال"})
+        ComboBox5.SelectedIndex = 0
+        For Each pair In New Object()() {New Object() {"انبار", TextBox6}, New Object() {"", TextBox11}, New Object() {"کالا", TextBox7}, New Object() {"", TextBox10},
+                                         New Object() {"تا تاریخ", TextBox13}, New Object() {"نوع", ComboBox5}, New Object() {"حساب", TextBox4}, New Object() {"", TextBox1}}
+            bala.Controls.Add(New Label With {.Text = CStr(pair(0)), .AutoSize = True})
+            bala.Controls.Add(CType(pair(1), Control))
+        Next
+        bala.Controls.Add(Button1)
+        bala.Controls.Add(Button2)
+        Controls.Add(DataGridView1)
+        Controls.Add(bala)
         Name = "Form_kardaks_kalaa1"
-        Text = "Form_kardaks_kalaa1"
+        Text = "کاردکس کالا"
         ClientSize = New Size(800, 500)
         RightToLeft = RightToLeft.Yes
         StartPosition = FormStartPosition.CenterScreen

@@ -272,4 +272,52 @@ Public Class WarehouseTests
         End Try
         Assert.Equal(10000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code_a=@p1 and code_k=11 and tadad=4", CInt(Year), CStr(Anbar))))
     End Sub
+
+    <Fact>
+    Public Sub StockCardShowsAnItemsMovementsWithTheirBalanceAndPrintsThem()
+        Records.Base()
+        ClearDocuments()
+        Dim balance As Object() = Nothing, printed As String = Nothing
+        Dim t = Answer()
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_kardaks_kalaa1)(Sub() Item(Main, "کاردکسکالاToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox7", "11")
+                    Click(f, "Button1")
+                    Dim card = Grid(f)
+                    Dim last = card.Rows(card.Rows.Count - 1)
+                    balance = {last.Cells("t_m").Value, last.Cells("g_m_v").Value, last.Cells("g_m_k").Value}
+                    Within(Of Form_gozaresh)(Sub() Click(f, "Button2"), Sub(g) printed = CStr(Member(Member(Member(g, "CrystalReportViewer1"), "ReportSource"), "RecordSelectionFormula")))
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal({CObj(4.0), 2500.0, 10000.0}, balance)
+        Assert.Equal("{kardaks.code_a}=91 and {kardaks.code_k_g}=1 and {kardaks.code_k_k}=1", printed)
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseLedgerListsTheWarehousesReceiptLines()
+        Records.Base()
+        ClearDocuments()
+        Dim line As Object() = Nothing
+        Dim t = Answer()
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_gozarsh_anbar)(Sub() Item(Main, "دفترانبارToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "t25", CStr(Anbar))
+                    SetText(f, "t1", "1")
+                    SetText(f, "t3", "1")
+                    Click(f, "Button1")
+                    Dim g = Grid(f)
+                    line = {g.Rows.Count, g.Rows(0).Cells("name2").Value, g.Rows(0).Cells("tadad_g").Value}
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal({CObj(1), "سیمان", 4.0}, line)
+    End Sub
 End Class
