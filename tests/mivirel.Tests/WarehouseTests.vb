@@ -27,7 +27,7 @@ Public Class WarehouseTests
     End Sub
 
     Private Shared Sub ClearDocuments()
-        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2"}
+        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore"}
             Sql("delete from " & t & " where salmali=@p0", CInt(Year))
         Next
     End Sub
