@@ -90,4 +90,29 @@ Public Class DefinitionTests
         Assert.Equal("04133334444", Sql("select tel from sharcat where name=@p0", "دهیاری نمونه"))
         Assert.Equal("دهیاری نمونه", Txt(Main, "ToolStripTextBox4"))
     End Sub
+
+    <Fact>
+    Public Sub DefaultAccountIsChosenFromItsLedgersSubAccounts()
+        Records.Base()
+        ' The year's default rows: the assets' ledger 102, its sub-account not yet chosen.
+        Sql("delete from pish_farz where salmali=@p0", CInt(Year))
+        Sql("insert into pish_farz (salmali, r, name_h, code1, code2) values (@p0, 18, @p1, 102, '')", CInt(Year), "حساب اموال")
+        Dim t = Answer()
+        Try
+            Within(Of Form_pish_farzea)(Sub() Item(Main, "مقادیرپیشفرضToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    Dim grid = CType(Member(f, "DataGridView2"), DataGridView)
+                    grid.CurrentCell = grid.Rows(0).Cells(3)
+                    Within(Of Form_entakhab_moein)(Sub() Press(grid, Keys.F1),
+                        Sub(m)
+                            Dim list = CType(Member(m, "DataGridView2"), DataGridView)
+                            list.CurrentCell = list.Rows(0).Cells(0)
+                            Press(list, Keys.Enter)
+                        End Sub)
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("1", Sql("select code2 from pish_farz where salmali=@p0 and r=18", CInt(Year)).ToString().Trim())
+    End Sub
 End Class
