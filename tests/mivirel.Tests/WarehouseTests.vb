@@ -320,4 +320,31 @@ Public Class WarehouseTests
         End Try
         Assert.Equal({CObj(1), "سیمان", 4.0}, line)
     End Sub
+
+    <Fact>
+    Public Sub TransferBetweenWarehousesIsWrittenAndRegistered()
+        Records.Base()
+        ClearDocuments()
+        Sql("delete from entegal_anbar where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
+            Within(Of Form_entegal_anbar_r1)(Sub() Item(Main, "انتقالبینانبارهاToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/20")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox8", "92")
+                    Press(Member(f, "TextBox8"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 3)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92'", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
+    End Sub
 End Class
