@@ -27,7 +27,7 @@ Public Class WarehouseTests
     End Sub
 
     Private Shared Sub ClearDocuments()
-        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore"}
+        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar"}
             Sql("delete from " & t & " where salmali=@p0", CInt(Year))
         Next
     End Sub
@@ -325,7 +325,6 @@ Public Class WarehouseTests
     Public Sub TransferBetweenWarehousesIsWrittenAndRegistered()
         Records.Base()
         ClearDocuments()
-        Sql("delete from entegal_anbar where salmali=@p0", CInt(Year))
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
