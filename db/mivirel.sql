@@ -952,23 +952,25 @@ CREATE TABLE [dbo].[mablag_kala] (
 )
 GO
 
+-- Columns in the order the load from last year (Form_mojode_aval_dorea_r1.ToolStripButton10)
+-- fills a copy of this table's rows by position before it bulk-copies them back.
 CREATE TABLE [dbo].[mojode_aval_dore] (
     [salmali] int NULL,
     [code] numeric(18, 0) NULL,
     [Date] char(10) NULL,
     [code_a] char(10) NULL,
     [r] int NULL,
-    [name_k] nvarchar(200) NULL,
     [code_k] int NULL DEFAULT ((0)),
-    [falag] char(1) NULL,
-    [code_k_g] int NULL DEFAULT ((0)),
-    [code_k_k] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(200) NULL,
     [vahad] nvarchar(50) NULL,
-    [name_a] nvarchar(200) NULL,
     [tadad] float NULL DEFAULT ((0)),
     [mablag_v] nvarchar(50) NULL,
     [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
-    [Sabt] bit NULL DEFAULT ((0))
+    [name_a] nvarchar(200) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [code_k_g] int NULL DEFAULT ((0)),
+    [code_k_k] int NULL DEFAULT ((0))
 )
 GO
 
@@ -1245,6 +1247,11 @@ CREATE TABLE [dbo].[sabt_asnad] (
 )
 GO
 
+-- The program's options, one row, as the database is made: the forms read Rows(0) of it (the
+-- asset receipt, the main window's start) and the start adds its further option columns.
+INSERT INTO dbo.sabt_asnad (forosh_ba_mojode_manfi, sarrasid_chek_m, sarrasid_chek_sh, mande_khals) VALUES (N'0', N'0', N'0', 0)
+GO
+
 CREATE TABLE [dbo].[sal_mali] (
     [code] numeric(18, 0) NULL,
     [name] nvarchar(200) NULL,
@@ -1397,6 +1404,11 @@ CREATE TABLE [dbo].[sharcat] (
 )
 GO
 
+-- The company's one row, as the database is made: the company-details window
+-- (Form_moshakhasat_shercat) updates it with no WHERE, and the main window reads its name.
+INSERT INTO dbo.sharcat (name, astan, Address, tel, fax) VALUES (N'', N'', N'', N'', N'')
+GO
+
 CREATE TABLE [dbo].[taraz_a] (
     [code_g] int NULL,
     [code_m] int NULL,
@@ -1419,39 +1431,41 @@ CREATE TABLE [dbo].[vahed_kala] (
 )
 GO
 
+-- A user's menu rights (read at sign-in): the user screen writes code, name and password, and
+-- a new user gets every right.
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
     [ramze] nvarchar(50) NULL,
     [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [shercat] nvarchar(50) NULL,
-    [sal_mali] nvarchar(50) NULL,
-    [anbar] nvarchar(50) NULL,
-    [vahed] nvarchar(50) NULL,
-    [kala] bit NULL,
-    [hasab] nvarchar(50) NULL,
-    [tarif_karbar] nvarchar(50) NULL,
-    [takhir_ramz] nvarchar(50) NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [bazkardan_gofl] nvarchar(50) NULL,
-    [gabz_riali] nvarchar(50) NULL,
-    [havale_riali] nvarchar(50) NULL,
-    [entagal_anbar] nvarchar(50) NULL,
-    [gabz_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [mojode_aval] nvarchar(50) NULL,
-    [kardaks] nvarchar(50) NULL,
-    [gozaresh_anbardari] nvarchar(50) NULL,
-    [daftar_anbar] nvarchar(50) NULL,
-    [daftar_amval] nvarchar(50) NULL,
-    [mojode_a_d_a] nvarchar(50) NULL,
-    [mojode_a_d_a_v] nvarchar(50) NULL,
-    [entagalamval] nvarchar(50) NULL,
-    [DarkhastKar] nvarchar(50) NULL,
-    [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL,
+    [shercat] nvarchar(50) NULL DEFAULT ('True'),
+    [sal_mali] nvarchar(50) NULL DEFAULT ('True'),
+    [anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [vahed] nvarchar(50) NULL DEFAULT ('True'),
+    [kala] bit NULL DEFAULT ((1)),
+    [hasab] nvarchar(50) NULL DEFAULT ('True'),
+    [tarif_karbar] nvarchar(50) NULL DEFAULT ('True'),
+    [takhir_ramz] nvarchar(50) NULL DEFAULT ('True'),
+    [tahia_poshtiban] nvarchar(50) NULL DEFAULT ('True'),
+    [bazyabi_poshtiban] nvarchar(50) NULL DEFAULT ('True'),
+    [bazkardan_gofl] nvarchar(50) NULL DEFAULT ('True'),
+    [gabz_riali] nvarchar(50) NULL DEFAULT ('True'),
+    [havale_riali] nvarchar(50) NULL DEFAULT ('True'),
+    [entagal_anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [gabz_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [havale_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [forosh_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_aval] nvarchar(50) NULL DEFAULT ('True'),
+    [kardaks] nvarchar(50) NULL DEFAULT ('True'),
+    [gozaresh_anbardari] nvarchar(50) NULL DEFAULT ('True'),
+    [daftar_anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [daftar_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_a_d_a] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_a_d_a_v] nvarchar(50) NULL DEFAULT ('True'),
+    [entagalamval] nvarchar(50) NULL DEFAULT ('True'),
+    [DarkhastKar] nvarchar(50) NULL DEFAULT ('True'),
+    [DarKastKharid] nvarchar(50) NULL DEFAULT ('True'),
+    [DarkhastKala] nvarchar(50) NULL DEFAULT ('True'),
     [d_s_kh] nvarchar(50) NULL,
     [sal] int NULL DEFAULT ((0))
 )

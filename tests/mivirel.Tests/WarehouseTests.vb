@@ -1,185 +1,349 @@
 Imports mivirel
 
-' Goods receipts and issues, through their own forms and routines, on one warehouse of the year.
+' Warehouse documents, each through its menu item and its own boxes and buttons, on the year's one
+' warehouse (Records).
 Public Class WarehouseTests
     Shared Sub New()
         Bin.Hook()
     End Sub
 
-    Const Anbar As Integer = 91
-
-    Private Shared Sub SeedWarehouseAndGoods()
-        Connect()
-        ' No documents held open, as after sign-in (it clears the user's locks).
-        Sql("delete from FrmFlag")
-        Sql("delete from anbar where code=@p0 and salmali=@p1", Anbar, CInt(Year))
-        Sql("insert into anbar (name, code, salmali) values (@p0, @p1, @p2)", "انبار آزمایشی", Anbar, CInt(Year))
-        Sql("delete from kala where salmali=@p0", CInt(Year))
-        Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('1', '1', @p0, @p1, @p2, 1001)", "سیمان", "کیسه", CInt(Year))
-    End Sub
-
-    Private Shared Sub SeedReceipt(code As Integer, sabt As Integer)
-        Sql("delete from g_anbar1 where salmali=@p0 and code_a=@p1", CInt(Year), Anbar)
-        Sql("delete from g_anbar2 where salmali=@p0 and code_a=@p1", CInt(Year), Anbar)
-        Sql("insert into g_anbar1 (salmali, code_g, code_a, Date, falag, sum_k, sharh, Sabt, noe) values (@p0, @p1, @p2, '1402/05/01', '0', 3000, '', @p3, 'a')", CInt(Year), code, Anbar, sabt)
-        Sql("insert into g_anbar2 (salmali, code_g, code_a, r, tadad, mab_v, noe, code_k, code_g_k, code_m_k) values (@p0, @p1, @p2, 1, 3, 1000, 'a', 1001, 1, 1)", CInt(Year), code, Anbar)
-        ' An empty line the user left (no item, no quantity).
-        Sql("insert into g_anbar2 (salmali, code_g, code_a, r, tadad, mab_v, noe) values (@p0, @p1, @p2, 2, 0, 0, 'a')", CInt(Year), code, Anbar)
-    End Sub
-
-    Private Shared Function OpenReceipt(code As Integer) As Form_Gabz_Anbar_riyali1
-        Dim f As New Form_Gabz_Anbar_riyali1
-        Display(f)
-        SetText(f, "TextBox7", CStr(Anbar))
-        SetText(f, "TextBox1", CStr(code))
-        Application.DoEvents()
-        Return f
+    Private Shared Function Grid(f As Form) As DataGridView
+        Return CType(Member(f, "DataGridView1"), DataGridView)
     End Function
 
+    Private Shared Function Locks(form As String) As Integer
+        Return CInt(Sql("select count(*) from FrmFlag where FrmName=@p0 and CodeKarbar=@p1", form, User))
+    End Function
+
+    ''' <summary>Writes a goods receipt through its window: date, description (Enter), one line, Save.</summary>
+    Private Shared Sub Receipt(f As Form, tadad As Integer, mab As Integer)
+        SetText(f, "TextBox2", "1402/05/01")
+        SetText(f, "TextBox15", "خرید سیمان")
+        Press(Member(f, "TextBox15"), Keys.Enter)
+        Cell(Grid(f), 0, 3, "11")
+        Cell(Grid(f), 0, 8, tadad)
+        Cell(Grid(f), 0, 9, mab)
+        Click(f, "SaveToolStripButton")
+    End Sub
+
+    Private Shared Sub ClearDocuments()
+        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar"}
+            Sql("delete from " & t & " where salmali=@p0", CInt(Year))
+        Next
+    End Sub
+
     <Fact>
-    Public Sub RegisteringAReceiptMarksItAndDropsItsEmptyLines()
-        SeedWarehouseAndGoods()
-        SeedReceipt(1, 0)
-        Dim f = OpenReceipt(1)
+    Public Sub GoodsReceiptIsWrittenAndRegisteredAndHoldsItsLockWhileOpen()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String), locked As Integer
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    Receipt(f, 4, 2500)
+                    locked = Locks("Form_Gabz_Anbar_riyali1")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)), String.Join(" / ", seen))
+        Assert.Equal(10000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and code_g=1", CInt(Year))))
+        ' The empty line Enter left after the first is dropped on registering.
+        Assert.Equal(11, CInt(Sql("select code_k from g_anbar2 where salmali=@p0 and code_g=1 and tadad=4 and mab_v=2500", CInt(Year))))
+        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_g=1", CInt(Year))))
+        ' The receipt is locked to this user while its window is open, and freed when it closes.
+        Assert.Equal(1, locked)
+        Assert.Equal(0, Locks("Form_Gabz_Anbar_riyali1"))
+    End Sub
+
+    <Fact>
+    Public Sub GoodsReceiptLineTakesItsPurchaseRequestFromThePicker()
+        Records.Base()
+        ClearDocuments()
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Assert.Equal("1", Txt(f, "TextBox22"))
-            Run(f, "sabt_a")
-            Assert.True(CBool(Sql("select Sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)), String.Join(" / ", seen))
-            Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)))
-            Assert.Equal("1", Txt(f, "TextBox10"))
+            RequestTests.PurchaseRequest()
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/06/05")
+                    SetText(f, "TextBox15", "خرید طبق درخواست")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Grid(f).CurrentCell = Grid(f).Rows(0).Cells(1)
+                    Within(Of Form_entakhab_DarkhatA)(Sub() Press(Grid(f), Keys.F1),
+                        Sub(p)
+                            Dim list = CType(Member(p, "GridEX1"), DataGridView)
+                            list.CurrentCell = list.Rows(0).Cells(0)
+                            Press(list, Keys.Enter)
+                        End Sub)
+                    Cell(Grid(f), 0, 9, 2600)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
         Finally
             t.Stop()
-            f.Dispose()
         End Try
+        Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and noe='a' and code_g=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(13000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and noe='a' and code_g=1", CInt(Year))))
+        Assert.Equal(5, CInt(Sql("select tadad from g_anbar2 where salmali=@p0 and noe='a' and code_gKh=22 and rKh=1 and code_k=11", CInt(Year))))
     End Sub
 
     <Fact>
-    Public Sub ARegisteredReceiptIsNeitherDeletedNorRegisteredAgainButCanBeTakenBack()
-        SeedWarehouseAndGoods()
-        SeedReceipt(1, 1)
-        Dim f = OpenReceipt(1)
+    Public Sub ARegisteredReceiptIsNotDeletedUntilItIsTakenBack()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String), kept As Integer
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    Receipt(f, 1, 100)
+                    Click(f, "ToolStripButton4")
+                    kept = CInt(Sql("select count(*) from g_anbar1 where salmali=@p0", CInt(Year)))
+                    Click(f, "ToolStripButton1")
+                    Click(f, "ToolStripButton4")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(1, kept)
+        Assert.Contains(seen, Function(s) s.Contains("ثبت شده است"))
+        Assert.Equal(0, CInt(Sql("select count(*) from g_anbar1 where salmali=@p0", CInt(Year))))
+        Assert.Equal(0, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0", CInt(Year))))
+    End Sub
+
+    ''' <summary>Writes an asset receipt of one desk bought on purchase request 7, through its window.</summary>
+    Private Shared Sub AssetReceipt()
+        Within(Of Form_Gabz_Anbar_riyali_amvalSanad1)(Sub() Item(Main, "قبضاموالToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "TextBox2", "1402/05/02")
+                SetText(f, "TextBox15", "خرید میز")
+                Press(Member(f, "TextBox15"), Keys.Enter)
+                Cell(Grid(f), 0, 3, "21")
+                Cell(Grid(f), 0, 5, 7)
+                Cell(Grid(f), 0, 9, 1)
+                Cell(Grid(f), 0, 10, 800000)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AssetReceiptIsWrittenAndRegisteredWithItsAssetNumber()
+        Records.Base()
+        ClearDocuments()
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            SetText(f, "TextBox10", "1")
-            Run(f, "del")
-            Assert.Equal(1, CInt(Sql("select count(*) from g_anbar1 where salmali=@p0 and code_a=@p1", CInt(Year), Anbar)))
-            Assert.Contains(seen, Function(s) s.Contains("ثبت شده است"))
-            Run(f, "b_sabt")
-            Assert.False(CBool(Sql("select Sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)))
-            Run(f, "del")
-            Assert.Equal(0, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_a=@p1", CInt(Year), Anbar)))
+            AssetReceipt()
         Finally
             t.Stop()
-            f.Dispose()
         End Try
+        Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and noe='b' and code_g=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and noe='b' and code_g=1", CInt(Year))))
+        Assert.Equal(800000, CInt(Sql("select mab_v from g_anbar2 where salmali=@p0 and noe='b' and code_k=21 and sh_amval>0", CInt(Year))))
     End Sub
 
     <Fact>
-    Public Sub NextReceiptNumberFollowsTheWarehousesLast()
-        SeedWarehouseAndGoods()
-        SeedReceipt(7, 0)
-        Dim f As New Form_Gabz_Anbar_riyali1
-        SetText(f, "TextBox7", CStr(Anbar))
-        Assert.Equal(8, CInt(Run(f, "max_code")))
-        f.Dispose()
-    End Sub
-
-    <Fact>
-    Public Sub RegisteringAnIssueMarksItAndKeepsItsTotal()
-        SeedWarehouseAndGoods()
-        Sql("delete from havale_a1 where salmali=@p0 and code_a=@p1", CInt(Year), CStr(Anbar))
-        Sql("delete from havale_a2 where salmali=@p0 and code_a=@p1", CInt(Year), CStr(Anbar))
-        Sql("insert into havale_a1 (salmali, code_h, code_a, Date, falag, sum_k, sharh, noe, Sabt) values (@p0, '1', @p1, '1402/05/02', '0', 0, '', 'a', 0)", CInt(Year), CStr(Anbar))
-        Sql("insert into havale_a2 (salmali, code_h, code_a, r, code_k_k, code_m_k, code_h_k, tadad, mab_v, noe) values (@p0, '1', @p1, 1, 1, 1, '1001', 2, 1000, 'a')", CInt(Year), CStr(Anbar))
-        Dim f As New Form_Havale_Anbar_riyali
+    Public Sub AssetOfAnAssetReceiptIsIssuedToAUnit()
+        Records.Base()
+        ClearDocuments()
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Display(f)
-            SetText(f, "TextBox7", CStr(Anbar))
-            SetText(f, "TextBox1", "1")
-            Application.DoEvents()
-            Run(f, "sabt_a")
-            Assert.True(CBool(Sql("select Sabt from havale_a1 where salmali=@p0 and code_a=@p1 and code_h='1'", CInt(Year), CStr(Anbar))), String.Join(" / ", seen))
-            Assert.Equal(2000, CInt(Sql("select sum_k from havale_a1 where salmali=@p0 and code_a=@p1 and code_h='1'", CInt(Year), CStr(Anbar))))
+            AssetReceipt()
+            Dim amval = CInt(Sql("select sh_amval from g_anbar2 where salmali=@p0 and noe='b'", CInt(Year)))
+            Within(Of Form_Havale_Anbar_riyali_amval)(Sub() Item(Main, "حوالهاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/03")
+                    SetText(f, "TextBox3", "تحویل میز")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, amval)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 8, 1)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
         Finally
             t.Stop()
-            f.Dispose()
         End Try
+        Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='b' and code_h=1", CInt(Year))), String.Join(" / ", seen))
+        ' The desk, from asset receipt 1, goes to the unit (account 101/1) under the asset account 102/1.
+        Assert.Equal(1, CInt(Sql("select sh_gabz from havale_a2 where salmali=@p0 and noe='b' and code_h=1 and code_m_t=1 and code_m_m=1", CInt(Year))))
     End Sub
 
     <Fact>
-    Public Sub StockCardRunsReceiptsAndIssuesAtTheMovingAverage()
-        SeedWarehouseAndGoods()
-        SeedReceipt(1, 1)
-        Sql("delete from havale_a1 where salmali=@p0 and code_a=@p1", CInt(Year), CStr(Anbar))
-        Sql("delete from havale_a2 where salmali=@p0 and code_a=@p1", CInt(Year), CStr(Anbar))
-        Sql("insert into havale_a1 (salmali, code_h, code_a, Date, falag, sum_k, sharh, noe, Sabt) values (@p0, '1', @p1, '1402/05/02', '0', 2000, '', 'a', 1)", CInt(Year), CStr(Anbar))
-        Sql("insert into havale_a2 (salmali, code_h, code_a, r, code_k_k, code_m_k, code_h_k, tadad, mab_v, noe) values (@p0, '1', @p1, 1, 1, 1, '1001', 2, 1000, 'a')", CInt(Year), CStr(Anbar))
-        Dim f As New Form_kardaks_kalaa1
-        f.new1()
-        SetText(f, "TextBox6", CStr(Anbar))
-        f.c_g_k = "1"
-        f.c_m_k = "1"
-        f.BazsaziKala()
-        Assert.Equal(1.0, f.t_m)
-        Assert.Equal(1000.0, f.m_k_m)
-        Assert.Equal(2, CInt(Sql("select count(*) from kardaks where code_a=@p0", Anbar)))
-        f.Dispose()
+    Public Sub GoodsIssueIsWrittenAndRegisteredWithItsTotal()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_Havale_Anbar_riyali)(Sub() Item(Main, "حوالهانبارریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/10")
+                    SetText(f, "TextBox3", "مصرف تعمیرات")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, "11")
+                    Cell(Grid(f), 0, 5, 1)
+                    Cell(Grid(f), 0, 7, 1)
+                    Cell(Grid(f), 0, 10, 3)
+                    Cell(Grid(f), 0, 11, 2500)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(7500, CInt(Sql("select sum_k from havale_a1 where salmali=@p0 and noe='a' and code_h='1'", CInt(Year))))
     End Sub
 
     <Fact>
-    Public Sub StockCountListIsRegisteredWithoutItsIncompleteLines()
-        SeedWarehouseAndGoods()
+    Public Sub StockCountListNamesItsGoodsAndIsRegisteredWithoutItsEmptyLine()
+        Records.Base()
         Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
-        Sql("insert into anbargardanik (salmali, code, Date, code_a, r, name_k, code_k, code_k_g, code_k_k, tadad, mablag_v, mablag_k, falag, Sabt) values (@p0, 1, '1402/12/29', @p1, 1, @p2, 1001, 1, 1, 4, '1000', 4000, '0', 0)", CInt(Year), CStr(Anbar), "سیمان")
-        Sql("insert into anbargardanik (salmali, code, Date, code_a, r, falag, Sabt) values (@p0, 1, '1402/12/29', @p1, 2, '0', 0)", CInt(Year), CStr(Anbar))
-        Dim f As New Form_anbargardani With {.namedatabase = "anbargardanik"}
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_anbargardani)(Sub() Item(Main, "لیستانبارکردانیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/12/29")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 5)
+                    Cell(Grid(f), 0, 5, 2400)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select Sabt from anbargardanik where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(1, CInt(Sql("select count(*) from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
+        Assert.Equal("سیمان", Sql("select name_k from anbargardanik where salmali=@p0 and code=1 and tadad=5 and mablag_k=12000 and code_k_g=1 and code_k_k=1", CInt(Year)))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesAreWrittenAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 10)
+                    Cell(Grid(f), 0, 5, 2000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select Sabt from mojode_aval_dore where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(20000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code=1 and code_k=11 and tadad=10", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesLoadLastYearsClosingStock()
+        Records.Base(900, "1401")
+        Records.Base()
+        ClearDocuments()
+        Sql("delete from g_anbar1 where salmali=900")
+        Sql("delete from g_anbar2 where salmali=900")
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            ' Last year: a receipt of 4 bags at 2,500.
+            ChooseYear(900)
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            ' This year, as the sign-in shows it: the opening balances of the warehouse, loaded from last year.
+            Connect()
+            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Click(f, "ToolStripButton10")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(10000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code_a=@p1 and code_k=11 and tadad=4", CInt(Year), CStr(Anbar))))
+    End Sub
+
+    <Fact>
+    Public Sub StockCardShowsAnItemsMovementsWithTheirBalanceAndPrintsThem()
+        Records.Base()
+        ClearDocuments()
+        Dim balance As Object() = Nothing, printed As String = Nothing
         Dim t = Answer()
         Try
-            Display(f)
-            SetText(f, "TextBox1", "1")
-            Application.DoEvents()
-            Assert.Equal("4000", Txt(f, "TextBox4").Replace(",", ""))
-            Run(f, "sabt")
-            Assert.Equal(1, CInt(Sql("select count(*) from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
-            Assert.True(CBool(Sql("select Sabt from anbargardanik where salmali=@p0 and code=1", CInt(Year))))
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_kardaks_kalaa1)(Sub() Item(Main, "کاردکسکالاToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox7", "11")
+                    Click(f, "Button1")
+                    Dim card = Grid(f)
+                    Dim last = card.Rows(card.Rows.Count - 1)
+                    balance = {last.Cells("t_m").Value, last.Cells("g_m_v").Value, last.Cells("g_m_k").Value}
+                    Within(Of Form_gozaresh)(Sub() Click(f, "Button2"), Sub(g) printed = CStr(Member(Member(Member(g, "CrystalReportViewer1"), "ReportSource"), "RecordSelectionFormula")))
+                End Sub)
         Finally
             t.Stop()
-            f.Dispose()
         End Try
+        Assert.Equal({CObj(4.0), 2500.0, 10000.0}, balance)
+        Assert.Equal("{kardaks.code_a}=91 and {kardaks.code_k_g}=1 and {kardaks.code_k_k}=1", printed)
     End Sub
 
     <Fact>
-    Public Sub TransferBetweenWarehousesIsRegistered()
-        SeedWarehouseAndGoods()
-        Sql("delete from anbar where code=92 and salmali=@p0", CInt(Year))
-        Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار دوم", CInt(Year))
-        Sql("delete from sal_mali where code=@p0", CInt(Year))
-        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
-        mivirel.modPublic.namesalmali = "سال مالی :1402"
-        ' The signed-in user, with the transfer right the form checks on opening.
-        Sql("delete from vorod where code=904")
-        Sql("insert into vorod (name, code, entagal_anbar) values (@p0, 904, 'True')", "انباردار")
-        Fensaro.set_data.IdKarbar = 904
-        Sql("delete from entegal_anbar where salmali=@p0", CInt(Year))
-        Sql("insert into entegal_anbar (salmali, code, Date, code_a1, code_a2, r, code_k, name_k, vahad, tadad, name_a1, name_a2, code_k_g, code_k_k, falag, mablag_v, mablag_k, Sabt) values (@p0, 1, '1402/05/03', @p1, '92', 1, 1001, @p2, @p3, 1, @p4, @p5, 1, 1, '0', '1000', 1000, 0)", CInt(Year), CStr(Anbar), "سیمان", "کیسه", "انبار آزمایشی", "انبار دوم")
-        Dim f As New Form_entegal_anbar_r1
+    Public Sub WarehouseLedgerListsTheWarehousesReceiptLines()
+        Records.Base()
+        ClearDocuments()
+        Dim line As Object() = Nothing
+        Dim t = Answer()
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Within(Of Form_gozarsh_anbar)(Sub() Item(Main, "دفترانبارToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "t25", CStr(Anbar))
+                    SetText(f, "t1", "1")
+                    SetText(f, "t3", "1")
+                    Click(f, "Button1")
+                    Dim g = Grid(f)
+                    line = {g.Rows.Count, g.Rows(0).Cells("name2").Value, g.Rows(0).Cells("tadad_g").Value}
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal({CObj(1), "سیمان", 4.0}, line)
+    End Sub
+
+    <Fact>
+    Public Sub TransferBetweenWarehousesIsWrittenAndRegistered()
+        Records.Base()
+        ClearDocuments()
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Display(f)
-            SetText(f, "TextBox1", "1")
-            Application.DoEvents()
-            Run(f, "sabt")
-            Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
+            Within(Of Form_entegal_anbar_r1)(Sub() Item(Main, "انتقالبینانبارهاToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/20")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox8", "92")
+                    Press(Member(f, "TextBox8"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 3)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
         Finally
             t.Stop()
-            f.Close()
-            f.Dispose()
         End Try
+        Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92'", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
     End Sub
 End Class
