@@ -72,9 +72,10 @@ export MONO_IOMAP=all
 export NTLM_USER_FILE="$ROOT/obj/sqldata/ntlm_user"
 bash stubs/SqlServer/start.sh || fail=1
 # One virtual display for the whole run: Xvfb picks a free display number and writes it to
-# -displayfd once it accepts connections; every test project then runs on it.
+# -displayfd once it accepts connections; every test project then runs on it. -noreset: the server
+# does not reset when a project's last window closes, which refused the next project's connection.
 rm -f obj/display
-Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>obj/display 2>obj/xvfb.log &
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp -noreset 3>obj/display 2>obj/xvfb.log &
 xvfb=$!
 for _ in $(seq 1 100); do [ -s obj/display ] && break; kill -0 $xvfb 2>/dev/null || break; sleep 0.2; done
 if [ -s obj/display ]; then export DISPLAY=":$(head -1 obj/display)"; else echo "Xvfb did not start"; cat obj/xvfb.log; fail=1; fi
