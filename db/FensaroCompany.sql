@@ -4891,6 +4891,8 @@ CREATE TABLE [dbo].[Table_AR_Avaledore] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Blok] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [Shomal] nvarchar(50) NULL,
@@ -4898,8 +4900,6 @@ CREATE TABLE [dbo].[Table_AR_Blok] (
     [Sharg] nvarchar(50) NULL,
     [Gharb] nvarchar(50) NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
     [flag] bit NULL
 )
 GO
@@ -4983,13 +4983,13 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Gheyrefaal] int NULL,
     [id] int NULL,
     [code_dy] nvarchar(50) NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [flag] bit NULL
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [CodeBoluk] nvarchar(50) NULL
 )
 GO
 
@@ -5117,7 +5117,7 @@ CREATE TABLE [dbo].[Table_ER_Adavat] (
     [noe] smallint NULL,
     [flag] bit NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [shomare] int NULL,
+    [shomare] nvarchar(50) NULL,
     [DateSakht] nvarchar(10) NULL,
     [name] nvarchar(200) NULL,
     [Sukht] nvarchar(50) NULL,

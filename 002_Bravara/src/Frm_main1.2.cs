@@ -853,6 +853,17 @@ namespace Bravara
             ClsFunction.FunQry(false, " CREATE VIEW [dbo].[Table_AR_M_AvarezShow] AS SELECT         dbo.Table_AR_M_Avarez_Formul.CodeAvarez, dbo.Table_AR_M_Avarez_Formul.CodeAvarezNahve, dbo.Table_AR_M_Avarez_Formul.Id, dbo.Table_AR_M_Avarez_Formul.code_dy,        dbo.Table_AR_M_Avarez_Formul.FormulEn, dbo.Table_AR_M_Avarez.Name, dbo.Table_AR_M_Avarez_nahvemohasebe.DateSodur, dbo.Table_AR_M_Avarez_nahvemohasebe.DateEjra,        dbo.Table_AR_M_Avarez_nahvemohasebe.DateEtebar, dbo.Table_AR_M_Avarez.NoeMablagh, dbo.Table_AR_M_Avarez_nahvemohasebe.MabnayeMohasebe FROM            dbo.Table_AR_M_Avarez INNER JOIN       dbo.Table_AR_M_Avarez_nahvemohasebe ON dbo.Table_AR_M_Avarez.code_dy = dbo.Table_AR_M_Avarez_nahvemohasebe.code_dy AND        dbo.Table_AR_M_Avarez.Id = dbo.Table_AR_M_Avarez_nahvemohasebe.CodeAvarez INNER JOIN    dbo.Table_AR_M_Avarez_Formul ON dbo.Table_AR_M_Avarez_nahvemohasebe.CodeAvarez = dbo.Table_AR_M_Avarez_Formul.CodeAvarez AND   dbo.Table_AR_M_Avarez_nahvemohasebe.code_dy = dbo.Table_AR_M_Avarez_Formul.code_dy AND dbo.Table_AR_M_Avarez_nahvemohasebe.Id = dbo.Table_AR_M_Avarez_Formul.CodeAvarezNahve ");
         }
 
+        /// <summary>
+        /// Under Mono a modal window disables every form the program has opened, hidden ones too,
+        /// while it is shown: the windows an earlier opening of this one showed are enabled again.
+        /// </summary>
+        private void Frm_main1_VisibleChanged(object sender, EventArgs e)
+        {
+            if (Visible)
+                foreach (Form f in Application.OpenForms)
+                    if (!f.Visible) f.Enabled = true;
+        }
+
         private void buttonCommand57_Click(object sender, CommandEventArgs e)
         {
             if (!Articles.Any(Article => Article.FormTitle.Contains(Classfrm.SFrm_AR_MohasebeFardi.Text)))

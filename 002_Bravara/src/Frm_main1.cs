@@ -935,6 +935,7 @@ namespace Bravara
             this.WindowState = System.Windows.Forms.FormWindowState.Maximized;
             this.Load += new System.EventHandler(this.Form_main1_Load);
             this.Shown += new System.EventHandler(this.Frm_main1_Shown);
+            this.VisibleChanged += new System.EventHandler(this.Frm_main1_VisibleChanged);
             this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.Form_main1_FormClosing);
             ((System.ComponentModel.ISupportInitialize)(this.ribbon1)).EndInit();
             ((System.ComponentModel.ISupportInitialize)(this.uiTab1)).EndInit();

@@ -1,0 +1,181 @@
+using System;
+using System.Data;
+using System.Linq;
+using System.Windows.Forms;
+using Bravara;
+using Xunit;
+using static Session;
+
+/// <summary>
+/// The company as calriro's village and year forms leave it: one registered village (Sabt) and its
+/// fiscal year for this Shamsi year, which Fensaro's village button opens Bravara on.
+/// </summary>
+public class RegisteredVillage
+{
+    public const string CodeDy = "04/01/01/01/01";
+
+    public RegisteredVillage()
+    {
+        string year = ClsFunction.MiladiToShamsi(DateTime.Now.Year + "", DateTime.Now.Month + "", DateTime.Now.Day + "").Substring(0, 4);
+        if (Sql("select * from dehyari where code_dy='01'").Rows.Count > 0) return;
+        Sql("insert into astan (code_a,name_a) values ('04',N'آذربایجان شرقی'); insert into shahrastan (code_a,code_sh,name_sh) values ('04','01',N'تبریز');" +
+            "insert into bakhsh (code_a,code_sh,code_b,name_b) values ('04','01','01',N'مرکزی'); insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('04','01','01','01',N'آجی چای');" +
+            "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt) values ('04','01','01','01','01',N'دهیاری آزمون',1);" +
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'04','01','01','01','01')",
+            year, year + "/01/01", year + "/12/29");
+    }
+}
+
+public partial class JobTests : IClassFixture<RegisteredVillage>
+{
+    // J2: a lookup list (education), two entries through its ribbon command and Save.
+    [Fact]
+    public void LookupEntriesAreSavedUnderTheirList()
+    {
+        InMain(main => Lookup(main, "buttonCommand15", "دیپلم", "لیسانس"));
+        Assert.Equal(new[] { "1 دیپلم", "2 لیسانس" }, Rows("select Id, Name from Table_EP_Tarif where FormName=N'مدارک تحصیلی' and code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    /// <summary>
+    /// A household through its register (ribbon "خانوار"): its address, the members button, each
+    /// member in the members window (relation by its code in the relations list), then Save.
+    /// </summary>
+    static void Household(Frm_main1 main, string address, params string[][] members)
+    {
+        Command(main, "buttonCommand20");
+        var form = Tab<Frm_ER_Khanevar>(main);
+        Type(form, "TAddress", address);
+        InDialog(() => Click(form, "ButtonX5"), afrad =>
+        {
+            foreach (string[] m in members)
+            {
+                Type(afrad, "tt1", m[3]);
+                Type(afrad, "TName", m[0]);
+                Type(afrad, "TLastname", m[1]);
+                Invoke(afrad, "TLastname_KeyUp", null, null);
+                Type(afrad, "TCodemelli", m[2]);
+                Type(afrad, "TShomareShenasname", "12");
+                Type(afrad, "TDateTavallod", "1360/01/01");
+                Answering(DialogResult.Yes, () => Click(afrad, "SaveButton"));
+            }
+        });
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+    }
+
+    /// <summary>The village's relations and two households (J2, J3 through their forms), once.</summary>
+    static void People(Frm_main1 main)
+    {
+        if (Sql("select * from Table_ER_Khanevar_Afrad where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        Command(main, "buttonCommand19");
+        var nesbat = Tab<Frm_EP_Adavat>(main);
+        foreach (string name in new[] { "سرپرست", "همسر" })
+        {
+            Type(nesbat, "TName", name);
+            Answering(DialogResult.Yes, () => Click(nesbat, "SaveToolStripButton"));
+        }
+        Household(main, "خیابان امام", new[] { "علی", "رضایی", "0499370899", "1" }, new[] { "زهرا", "رضایی", "0012345678", "2" });
+        Household(main, "کوچه باغ", new[] { "حسن", "کریمی", "0076543210", "1" });
+    }
+
+    // J3: two households, the first with two members, through the register and its members window.
+    [Fact]
+    public void HouseholdsAreRegisteredWithTheirMembers()
+    {
+        InMain(People);
+        DataTable kh = Sql("select Id, Address from Table_ER_Khanevar where code_dy=@p0 order by Id", RegisteredVillage.CodeDy);
+        Assert.Equal(new[] { "1 خیابان امام", "2 کوچه باغ" }, kh.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim() + " " + r[1]).ToArray());
+        DataTable afrad = Sql("select CodeKhanevar, Name, LastName, CodeMelli, Sarparast, Nesbat from Table_ER_Khanevar_Afrad where code_dy=@p0 order by CodeKhanevar, Id", RegisteredVillage.CodeDy);
+        Assert.Equal(new[] { "1 علی رضایی 0499370899 1 1", "1 زهرا رضایی 0012345678 0 2", "2 حسن کریمی 0076543210 1 1" },
+            afrad.Rows.Cast<DataRow>().Select(r => string.Join(" ", r.ItemArray.Select(x => x.ToString().Trim()))).ToArray());
+    }
+}
+
+public partial class JobTests
+{
+    static string[] Rows(string sql, params object[] args)
+    {
+        return Sql(sql, args).Rows.Cast<DataRow>().Select(r => string.Join(" ", r.ItemArray.Select(x => x.ToString().Trim()))).ToArray();
+    }
+
+    /// <summary>Entries of a lookup list through its ribbon command (J2).</summary>
+    static void Lookup(Frm_main1 main, string command, params string[] names)
+    {
+        Command(main, command);
+        var form = Tab<Frm_EP_Adavat>(main);
+        foreach (string name in names)
+        {
+            Type(form, "TName", name);
+            Answering(DialogResult.Yes, () => Click(form, "SaveToolStripButton"));
+        }
+    }
+
+    // J6: two machines of a resident, with their plate numbers in three parts.
+    [Fact]
+    public void EquipmentIsRegisteredForItsOwnerWithItsPlate()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Lookup(main, "buttonCommand12", "تراکتور", "کمباین");
+            Command(main, "buttonCommand25");
+            var form = Tab<Frm_ER_Adavat1>(main);
+            foreach (var (noe, plate) in new[] { ("تراکتور", new[] { "12", "ب", "345" }), ("کمباین", new[] { "67", "ج", "890" }) })
+            {
+                TypeAndLeave(form, "TLastName", "کریمی");
+                TypeAndLeave(form, "TNoe", noe);
+                Type(form, "TShomare1", plate[0]); Type(form, "TShomare2", plate[1]); Type(form, "TShomare3", plate[2]);
+                Field<ComboBox>(form, "CoSukht").SelectedIndex = 0;
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "1 1 2 12,ب,345", "2 2 2 67,ج,890" }, Rows("select Id, Noe, LastName, Shomare from Table_ER_Adavat where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+
+    // J7: two business licences of a resident.
+    [Fact]
+    public void BusinessLicencesAreRegisteredForTheirHolder()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Lookup(main, "buttonCommand18", "نانوایی", "بقالی");
+            Command(main, "buttonCommand26");
+            var form = Tab<Frm_ER_Parvane>(main);
+            foreach (var (senf, no) in new[] { ("نانوایی", "101"), ("بقالی", "102") })
+            {
+                TypeAndLeave(form, "TLastName", "کریمی");
+                TypeAndLeave(form, "TNoeSenf", senf);
+                Type(form, "TShomareParvane", no);
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "1 1 2 1 101", "2 2 2 1 102" }, Rows("select Id, NoeSenf, LastName, Name, ShomareParvane from Table_ER_Parvane where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+
+    // J8: two blocks, and two sub-blocks of the first (chosen by double-clicking it).
+    [Fact]
+    public void BlocksAndTheirSubBlocksAreRegistered()
+    {
+        InMain(main =>
+        {
+            Command(main, "buttonCommand47");
+            var form = Tab<Frm_AR_Blok>(main);
+            foreach (string name in new[] { "بلوک شمالی", "بلوک جنوبی" })
+            {
+                Type(form, "TBolukName", name);
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+            DoubleClickRow(form, "Dg", 0);
+            foreach (string name in new[] { "محله الف", "محله ب" })
+            {
+                Type(form, "TNamesub", name);
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "1 بلوک شمالی", "2 بلوک جنوبی" }, Rows("select Id, Name from Table_AR_Blok where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 محله الف", "1 2 محله ب" }, Rows("select CodeBoluk, Id, Name from Table_AR_ZirBlok where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+}
