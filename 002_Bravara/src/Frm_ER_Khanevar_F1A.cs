@@ -10,6 +10,9 @@ namespace Bravara
         public Frm_ER_Khanevar_F1A()
         {
             InitializeComponent();
+            // The grid's columns in the order select() reads them (its layout is not in the source).
+            foreach (string column in new[] { "CodeKhanevar", "LastName", "Name", "CodeMelli", "NamePedar", "ShShenasname", "DateTavallod", "Id" })
+                Dg.RootTable.Columns.Add(column).DataMember = column;
         }
 
         private static string SqlText(string value)

@@ -59,8 +59,8 @@ namespace Bravara
                 
                 Dg.Enabled = false;
                 GroupPanel2.Enabled = false;
-                TName.Text = "";
-                TLastName.Text = "";
+                // A six-dang deed's one owner (its row Id 0) is the land's owner.
+                OwnerOfLand();
 
                 TMizanMalekiat.Text = "";
 
@@ -79,32 +79,24 @@ namespace Bravara
             {
                 TLastName.Focus();
                 if (Dg.DataSource == null || CoNoemalekiat.Enabled == true)
-                {
-                    if (Classfrm.f1Form_ER_Zamin.Visible == true)
-                    {
-                        
-                        TLastName.Text = Classfrm.f1Form_ER_Zamin.TLastName.Text.Trim();
-                        TLastName.Tag = Classfrm.f1Form_ER_Zamin.TLastName.Tag.ToString();
-                        TName.Text = Classfrm.f1Form_ER_Zamin.TName.Text.Trim();
-                        TName.Tag = Classfrm.f1Form_ER_Zamin.TName.Tag.ToString();
-                        TCodeMellki.Text = Classfrm.f1Form_ER_Zamin.TCodeMelli.Text.Trim();
-                    }
-                    else
-                    {
-                        
-                        TLastName.Text = Classfrm.SForm_ER_Zamin.TLastName.Text.Trim();
-                        TLastName.Tag = Classfrm.SForm_ER_Zamin.TLastName.Tag.ToString();
-                        TName.Text = Classfrm.SForm_ER_Zamin.TName.Text.Trim();
-                        TName.Tag = Classfrm.SForm_ER_Zamin.TName.Tag.ToString();
-                        TCodeMellki.Text = Classfrm.SForm_ER_Zamin.TCodeMelli.Text.Trim();
-                    }
-                }
+                    OwnerOfLand();
 
                 
                 Dg.Enabled = true;
                 GroupPanel2.Enabled = true;
                 TId.Enabled = true;
             }
+        }
+
+        /// <summary>The owner boxes take the owner of the land whose deed this is.</summary>
+        private void OwnerOfLand()
+        {
+            Frm_ER_Zamin zamin = Classfrm.f1Form_ER_Zamin.Visible ? Classfrm.f1Form_ER_Zamin : Classfrm.SForm_ER_Zamin;
+            TLastName.Text = zamin.TLastName.Text.Trim();
+            TLastName.Tag = zamin.TLastName.Tag.ToString();
+            TName.Text = zamin.TName.Text.Trim();
+            TName.Tag = zamin.TName.Tag.ToString();
+            TCodeMellki.Text = zamin.TCodeMelli.Text.Trim();
         }
 
         private void Form_ER_Zamin_Sanad_FormClosing(object sender, FormClosingEventArgs e)

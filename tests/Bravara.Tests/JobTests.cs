@@ -179,3 +179,61 @@ public partial class JobTests
         Assert.Equal(new[] { "1 1 محله الف", "1 2 محله ب" }, Rows("select CodeBoluk, Id, Name from Table_AR_ZirBlok where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    // J4: two lands of a resident; the first with a well and a deed shared with another resident,
+    // chosen in the person picker.
+    [Fact]
+    public void LandsAreRegisteredWithTheirWellAndDeed()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Lookup(main, "buttonCommand17", "زراعی", "مسکونی");
+            Command(main, "buttonCommand24");
+            var form = Tab<Frm_ER_Zamin>(main);
+            TypeAndLeave(form, "TLastName", "کریمی");
+            TypeAndLeave(form, "TNoeZamin", "زراعی");
+            Type(form, "TMasahat", "500");
+            Field<CheckBox>(form, "Chchah").Checked = true;
+            Field<CheckBox>(form, "ChSanad").Checked = true;
+            InDialog(() => Click(form, "BChah"), chah =>
+            {
+                Type(chah, "TDateHafr", "1400/01/01");
+                Type(chah, "TOmg", "40");
+                Answering(DialogResult.Yes, () => Click(chah, "SaveButton"));
+            });
+            InDialog(() => Click(form, "BSanad"), sanad =>
+            {
+                Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 0;
+                Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 1;
+                Type(sanad, "TMizanMalekiat", "3");
+                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+                InDialog(() => TypeAndLeave(sanad, "TLastName", "رضایی"), picker =>
+                {
+                    var grid = Field<Janus.Windows.GridEX.GridEX>(picker, "Dg");
+                    grid.Row = Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells[2].Value.ToString() == "زهرا");
+                    Click(picker, "ToolStripButton1");
+                });
+                Type(sanad, "TMizanMalekiat", "3");
+                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+            });
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            TypeAndLeave(form, "TLastName", "کریمی");
+            TypeAndLeave(form, "TNoeZamin", "مسکونی");
+            Type(form, "TMasahat", "200");
+            Field<CheckBox>(form, "ChSanad").Checked = true;
+            InDialog(() => Click(form, "BSanad"), sanad =>
+            {
+                Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 1;
+                Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 0;
+                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+            });
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        });
+        Assert.Equal(new[] { "1 1 500.00 2 1 True", "2 2 200.00 2 1 True" }, Rows("select Id, NoeZamin, Masahat, LastName, Name, Sanad from Table_ER_Zamin where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 1400/01/01 40" }, Rows("select Id, CodeZamin, DateHafr, Omg from Table_ER_Zamin_Chah where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 2 1 3", "2 1 1 2 3", "0 2 2 1 6" }, Rows("select Id, CodeZamin, LastName, Name, MizanMalekiat from Table_ER_Zamin_Sanad where code_dy=@p0 order by CodeZamin, Id", RegisteredVillage.CodeDy));
+    }
+}
