@@ -24,6 +24,9 @@ namespace Bravara
         public Frm_AR_M_Avarez_Formol()
         {
             InitializeComponent();
+            // The factor grid's columns in the order DgP_DoubleClick reads them (its layout is not in the source).
+            foreach (string column in new[] { "AmelName", "ParameterName" })
+                DgP.RootTable.Columns.Add(column).DataMember = column;
         }
 
         private void Frm_AR_M_Avarez_Formol_Shown(object sender, EventArgs e)

@@ -237,3 +237,56 @@ public partial class JobTests
         Assert.Equal(new[] { "1 1 2 1 3", "2 1 1 2 3", "0 2 2 1 6" }, Rows("select Id, CodeZamin, LastName, Name, MizanMalekiat from Table_ER_Zamin_Sanad where code_dy=@p0 order by CodeZamin, Id", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    /// <summary>
+    /// The levies through their definitions (J10): a levy of a fixed yearly amount and a levy by
+    /// formula (the levy coefficient times 2000); each gets its rule on the second tab.
+    /// </summary>
+    static void Levies(Frm_main1 main)
+    {
+        if (Sql("select * from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        Command(main, "buttonCommand31");
+        var form = Tab<Frm_AR_M_Avarez>(main);
+        foreach (var (name, kind) in new[] { ("عوارض زباله", 0), ("عوارض حصار کشی", 1) })
+        {
+            Type(form, "TName", name);
+            Field<ComboBox>(form, "CoMablagh").SelectedIndex = kind;
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        }
+        var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+        DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells["Name"].Value.ToString() == "عوارض زباله"));
+        Type(form, "TDateSodur", "1403/01/01");
+        Type(form, "TDateEjra", "1403/01/01");
+        Field<ComboBox>(form, "CoMabnayemohasebe").SelectedIndex = 2;
+        Type(form, "TmablaghSabet", "150000");
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        Field<DevComponents.DotNetBar.TabControl>(form, "tab1").SelectedTabIndex = 0;
+        DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells["Name"].Value.ToString() == "عوارض حصار کشی"));
+        Type(form, "TDateSodur", "1403/01/01");
+        Type(form, "TDateEjra", "1403/01/01");
+        Field<ComboBox>(form, "CoMabnayemohasebe").SelectedIndex = 3;
+        InDialog(() => Click(form, "BFormol"), formol =>
+        {
+            var forms = Field<Janus.Windows.GridEX.GridEX>(formol, "DgForm");
+            forms.Row = 0;
+            Invoke(forms, "OnClick", EventArgs.Empty);
+            DoubleClickRow(formol, "DgP", 0);
+            foreach (string b in new[] { "BStar", "B2", "Bsefr", "Bsefr", "Bsefr" }) Click(formol, b);
+            Answering(DialogResult.Yes, () => Click(formol, "SaveButton"));
+        });
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+    }
+
+    // J10: two levies, one of a fixed amount and one by a formula built from the coefficient list.
+    [Fact]
+    public void LeviesAreDefinedWithTheirRulesAndFormula()
+    {
+        InMain(Levies);
+        string[] levies = Rows("select Name, NoeMablagh, Khosusiat from Table_AR_M_Avarez where code_dy=@p0 and Name in (N'عوارض زباله', N'عوارض حصار کشی') order by Id", RegisteredVillage.CodeDy);
+        Assert.Equal(new[] { "عوارض زباله مبلغ ثابت دارد 1", "عوارض حصار کشی محاسبه با فرمول 1" }, levies);
+        Assert.Equal(new[] { "سالانه 150000", "موردی 0" }, Rows("select n.MabnayeMohasebe, n.Mablagh from Table_AR_M_Avarez_nahvemohasebe n join Table_AR_M_Avarez a on a.Id=n.CodeAvarez and a.code_dy=n.code_dy where n.code_dy=@p0 order by a.Id", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "B ,*,2,0,0,0" }, Rows("select FormulEn from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy));
+    }
+}
