@@ -4944,30 +4944,30 @@ CREATE TABLE [dbo].[Table_AR_M_Avarez_nahvemohasebe] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [IdSalMali] int NULL,
+    [IdAvarez] numeric(18, 0) NULL,
     [DateMohasebe] nvarchar(10) NULL,
+    [Mohlat] nvarchar(50) NULL,
     [AzDate] nvarchar(10) NULL,
     [TaDate] nvarchar(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL,
-    [IdAvarez] numeric(18, 0) NULL,
-    [flag] bit NULL,
-    [Mohlat] nvarchar(50) NULL,
     [Message] nvarchar(50) NULL,
-    [IdSalMali] int NULL
+    [flag] bit NULL
 )
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
-    [MablaghAvarez] numeric(18, 0) NULL,
-    [Moavaghe] nvarchar(50) NULL,
-    [Takhfif] numeric(15, 2) NULL,
-    [BedehiGabli] numeric(18, 0) NULL,
-    [TalabGabli] numeric(18, 0) NULL,
+    [MablaghAvarez] numeric(18, 0) NULL DEFAULT ((0)),
+    [Moavaghe] nvarchar(50) NULL DEFAULT ((0)),
+    [Takhfif] numeric(15, 2) NULL DEFAULT ((0)),
+    [BedehiGabli] numeric(18, 0) NULL DEFAULT ((0)),
+    [TalabGabli] numeric(18, 0) NULL DEFAULT ((0)),
     [IdAfrad] int NULL,
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
+    [Id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,

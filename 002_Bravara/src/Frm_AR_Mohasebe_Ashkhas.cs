@@ -26,6 +26,11 @@ namespace Bravara
         public Frm_AR_Mohasebe_Ashkhas()
         {
             InitializeComponent();
+            // The grids' columns in the order their cells are read (their layouts are not in the source).
+            foreach (string column in new[] { "LastName", "Name", "NameTag", "LastNameTag", "CodeMelliTag", "Code", "Sarparast", "AddressTag", "CodeZamin", "CodeAmOm", "CodeAmKh" })
+                Dg.RootTable.Columns.Add(column).DataMember = column;
+            foreach (string column in new[] { "Id", "IdKanevar", "IdAfrad", "Code", "Sarparast", "NameTag", "LastNameTag", "CodeMelliTag", "AddressTag" })
+                DgEntekhab.RootTable.Columns.Add(column).DataMember = column;
         }
 
         private void Frm_AR_Mohasebe_Ashkhas_Shown(object sender, EventArgs e)

@@ -139,7 +139,7 @@ namespace Bravara
             if (TName.Text.Trim() != "" && TName.Tag.ToString().Trim() == "")
             {
                 DataTable tbl = new DataTable();
-                tbl = ClsFunction.FunQry(false, " select Id,Name from Table_AR_M_Avarez where Name like N'%" + ClsFunction.toPersianSQL(TName.Text.Trim()) + "%' and  code_dy='" + ClsFunction.code_dy + "' and Id in (select CodeAvarez from Table_AR_M_Avarez_nahvemohasebe where Khosusiat='1' and code_dy='" + ClsFunction.code_dy + "') order by Id");
+                tbl = ClsFunction.FunQry(false, " select Id,Name from Table_AR_M_Avarez where Name like N'%" + ClsFunction.toPersianSQL(TName.Text.Trim()) + "%' and  code_dy='" + ClsFunction.code_dy + "' and Khosusiat='1' order by Id");
                 if (tbl.Rows.Count == 1)
                 {
                     TName.Text = tbl.Rows[0]["Name"].ToString();

@@ -290,3 +290,36 @@ public partial class JobTests
         Assert.Equal(new[] { "B ,*,2,0,0,0" }, Rows("select FormulEn from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    // J11: the refuse levy (150000 a year) run over a year for two residents chosen in the
+    // people window (double-click), stored and computed.
+    [Fact]
+    public void GroupLevyRunBillsEveryResident()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Levies(main);
+            Command(main, "buttonCommand30");
+            var form = Tab<Frm_AR_Mohasebea>(main);
+            TypeAndLeave(form, "TName", "زباله");
+            Type(form, "TAzDate", "1403/01/01");
+            Type(form, "TTaDate", "1403/12/29");
+            Type(form, "TMohlat", "30");
+            InDialog(() => Click(form, "BSelect"), ashkhas =>
+            {
+                DoubleClickRow(ashkhas, "Dg", 0);
+                DoubleClickRow(ashkhas, "Dg", 0);
+            });
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            var list = Field<Janus.Windows.GridEX.GridEX>(form, "DgList");
+            list.Row = list.RowCount - 1;
+            Invoke(list, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+            Click(form, "MohasebeButton");
+        });
+        Assert.Equal(new[] { "1 1 150000", "2 1 150000" },
+            Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
+    }
+}
