@@ -5014,7 +5014,7 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [flag] bit NULL,
-    [Gheyrefaal] int NULL
+    [Gheyrefaal] bit NULL
 )
 GO
 
@@ -5185,9 +5185,9 @@ CREATE TABLE [dbo].[Table_ER_Khanevar_Afrad] (
     [LastName] nvarchar(200) NULL,
     [NameMadar] nvarchar(200) NULL,
     [VaziatTahol] nvarchar(50) NULL,
-    [Fot] int NULL,
+    [Fot] bit NULL,
     [DateFot] nvarchar(10) NULL,
-    [Sarparast] int NULL,
+    [Sarparast] bit NULL,
     [NameKol] nvarchar(200) NULL,
     [flag] bit NULL DEFAULT ((0))
 )

@@ -33,13 +33,10 @@ namespace Bravara
         // Report filter texts that the levy report forms pass to one another.
         public static string s2 = "", s12 = "", ss12 = "", ss22 = "", m2 = "", m12 = "", e12 = "", g2 = "", noe2 = "", ch2 = "", IDP2 = "";
 
-        private static SqlConnection conOwn;
-
-        /// <summary>The company database: the connection Fensaro holds open, unless one is set here.</summary>
+        /// <summary>The company database: the connection Fensaro holds open.</summary>
         public static SqlConnection con
         {
-            get { return conOwn ?? FensaroCon(); }
-            set { conOwn = value; }
+            get { return FensaroCon(); }
         }
 
         // Apart, so that Fensaro is loaded only when its connection is asked for.

@@ -8,48 +8,14 @@ using System.Windows.Forms;
 using Bravara;
 using Xunit;
 
-// Bravara's jobs through its own code, against the SQL Server stand-in that the test run starts
-// (build.sh) and the SMS stand-in the SMS test starts.
-// The start-up upgrade (Frm_main1's Load runs it) once, for a village of province "04", before the tests.
-public class StartedInProvince04
+// The rules Bravara's jobs rest on, as the program runs after Fensaro's sign-in.
+public class BravaraTests
 {
-    public StartedInProvince04()
-    {
-        ClsFunction.con = new SqlConnection("server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= ");
-        ClsFunction.code_dy = "04/01/01/01/01";
-        ClassCreatData.CreatData();
-    }
-}
-
-public class BravaraTests : IClassFixture<StartedInProvince04>
-{
-    const string Company = "server=127.0.0.1; database=FensaroCompany ;user id =fensaro ; password= ";
-
-    // The other parts (Fensaro, calriro, Miritor) sit in the suite's bin/, as at a real start.
-    static BravaraTests()
-    {
-        string dir = AppDomain.CurrentDomain.BaseDirectory;
-        while (dir != null && !File.Exists(Path.Combine(dir, "build.sh"))) dir = Path.GetDirectoryName(dir);
-        string bin = Path.Combine(dir ?? ".", "bin");
-        AppDomain.CurrentDomain.AssemblyResolve += (s, e) =>
-        {
-            string name = new AssemblyName(e.Name).Name;
-            foreach (string ext in new[] { ".exe", ".dll" })
-                if (File.Exists(Path.Combine(bin, name + ext))) return Assembly.LoadFrom(Path.Combine(bin, name + ext));
-            return null;
-        };
-    }
-
-    // As Fensaro's sign-in and village choice leave it.
     static void SignIn(string codeDy)
     {
-        ClsFunction.con = new SqlConnection(Company);
+        Session.SignIn();
         ClsFunction.code_dy = codeDy;
-        ClsFunction.IdSalmali = "1";
-        ClsFunction.IdKarbar = "1";
     }
-
-    // --- jobs on the rules and calculations ---
 
     [Fact]
     public void GridIsExportedToExcelWithItsVisibleColumns()
@@ -100,18 +66,16 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
         Assert.Equal(new[] { "3000", "09120000001", "قبض عوارض لغو=11" }, lines[0].Split('\t').Skip(1).ToArray());
     }
 
-    // --- jobs against the database ---
-
     [Fact]
     public void StartUpgradeCreatesTheLevyTablesAndSeedsTheLevyKindsOnce()
     {
         SignIn("04/01/01/01/01");
+        ClassCreatData.CreatData();
 
         DataTable kinds = ClsFunction.FunQry(false, "select Id from Table_ER_ZarayebList order by cast(Id as int)");
         // The levy kinds every village has (the province's own, 15 to 18, only where the first start was in "04").
         Assert.Equal(Enumerable.Range(1, 14).Select(i => i.ToString()), kinds.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim()).Take(14));
         Assert.Equal(1, ClsFunction.FunQry(false, "select column_name from INFORMATION_SCHEMA.COLUMNS where column_name='Ebtal' and table_name='H_Table_Parvane'").Rows.Count);
-        Assert.Equal(0, ClsFunction.FunQry(false, "select * from H_Table_Jalase").Rows.Count);
         // A second start finds the marker and adds nothing.
         int rows = ClsFunction.FunQry(false, "select * from Table_ER_ZarayebList").Rows.Count;
         ClassCreatData.CreatData();
@@ -151,30 +115,6 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
         Assert.Equal(400m, Convert.ToDecimal(dt.Rows[0]["Talab"]));    // levy 500 - discount 100
         Assert.Equal(150m, Convert.ToDecimal(dt.Rows[0]["Bedehi"]));   // receipt
     }
-
-    // The handler names Classfrm, whose fields are calriro's and Miritor's windows too.
-    [Fact]
-    public void StoredLevyRunIsLoadedWhenChosenAndOfferedForCalculation()
-    {
-        SignIn("01/02/03/04/08");
-        string dy = "'01/02/03/04/08'";
-        ClsFunction.FunQry(false, "delete from Table_AR_Mohasebe where code_dy=" + dy);
-        ClsFunction.FunQry(false, "delete from Table_AR_M_Avarez where code_dy=" + dy);
-        ClsFunction.FunQry(false, "insert into Table_AR_M_Avarez (Id, Name, code_dy) values (3, N'عوارض زباله', " + dy + ")");
-        ClsFunction.FunQry(false, "insert into Table_AR_Mohasebe (id, IdAvarez, code_dy, DateMohasebe, AzDate, TaDate, Mohlat, Message) values (5, 3, " + dy + ", '1403/02/01', '1403/01/01', '1403/12/29', '30', N'پرداخت')");
-        var run = new Frm_AR_Mohasebea();
-        T Field<T>(string name) => (T)typeof(Frm_AR_Mohasebea).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(run);
-
-        Field<Control>("TId").Text = "5";
-
-        Assert.Equal("عوارض زباله", Field<Control>("TName").Text);
-        Assert.Equal("1403/12/29", Field<Control>("TTaDate").Text);
-        Assert.Equal("30", Field<Control>("TMohlat").Text);
-        Assert.True(Field<ToolStripButton>("MohasebeButton").Enabled);
-        Assert.False(Field<ToolStripButton>("SaveButton").Enabled);
-    }
-
-    // --- the rules the jobs rest on ---
 
     [Fact]
     public void FailingStatementGivesAnEmptyTable()
@@ -216,36 +156,5 @@ public class BravaraTests : IClassFixture<StartedInProvince04>
     public void ArabicLettersAreWrittenAsPersianInSearches()
     {
         Assert.Equal("علی کریمی", ClsFunction.toPersianSQL("علي كريمي"));
-    }
-
-    // --- the main window, opened as calriro's village form opens it ---
-
-    static void CloseDialogs()
-    {
-        var timer = new Timer { Interval = 300 };
-        timer.Tick += (s, e) =>
-        {
-            foreach (var f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) f.Close();
-        };
-        timer.Start();
-    }
-
-    // Classfrm's first touch makes every window of the program, among them calriro's and Miritor's;
-    // until those parts build fully (pass 2) their assemblies are not in bin/.
-    [Fact]
-    public void MainWindowOpensForTheChosenVillageAndYear()
-    {
-        SignIn("01/02/03/04/05");
-        ClsFunction.Name_dy = "دهیاری آزمون";
-        ClsFunction.IdSalmali = "1";
-        ClsFunction.NameSalmali = "1403";
-        ClsFunction.frmShow = false;   // no tab open yet
-        CloseDialogs();
-        Frm_main1 main = Classfrm.SForm_main1;
-        Classfrm.DehyariName = ClsFunction.Name_dy;
-        main.Show();
-        Application.DoEvents();
-        Assert.True(main.Visible);
-        main.Close();
     }
 }

@@ -12,16 +12,16 @@ using static Session;
 /// </summary>
 public class RegisteredVillage
 {
-    public const string CodeDy = "04/01/01/01/01";
+    public const string CodeDy = "01/01/01/01/01";
 
     public RegisteredVillage()
     {
         string year = ClsFunction.MiladiToShamsi(DateTime.Now.Year + "", DateTime.Now.Month + "", DateTime.Now.Day + "").Substring(0, 4);
         if (Sql("select * from dehyari where code_dy='01'").Rows.Count > 0) return;
-        Sql("insert into astan (code_a,name_a) values ('04',N'آذربایجان شرقی'); insert into shahrastan (code_a,code_sh,name_sh) values ('04','01',N'تبریز');" +
-            "insert into bakhsh (code_a,code_sh,code_b,name_b) values ('04','01','01',N'مرکزی'); insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('04','01','01','01',N'آجی چای');" +
-            "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt) values ('04','01','01','01','01',N'دهیاری آزمون',1);" +
-            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'04','01','01','01','01')",
+        Sql("insert into astan (code_a,name_a) values ('01',N'آذربایجان شرقی'); insert into shahrastan (code_a,code_sh,name_sh) values ('01','01',N'تبریز');" +
+            "insert into bakhsh (code_a,code_sh,code_b,name_b) values ('01','01','01',N'مرکزی'); insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('01','01','01','01',N'آجی چای');" +
+            "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt,Groh) values ('01','01','01','01','01',N'دهیاری آزمون',1,'0');" +
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','01')",
             year, year + "/01/01", year + "/12/29");
     }
 }
@@ -88,7 +88,7 @@ public partial class JobTests
         DataTable kh = Sql("select Id, Address from Table_ER_Khanevar where code_dy=@p0 order by Id", RegisteredVillage.CodeDy);
         Assert.Equal(new[] { "1 خیابان امام", "2 کوچه باغ" }, kh.Rows.Cast<DataRow>().Select(r => r[0].ToString().Trim() + " " + r[1]).ToArray());
         DataTable afrad = Sql("select CodeKhanevar, Name, LastName, CodeMelli, Sarparast, Nesbat from Table_ER_Khanevar_Afrad where code_dy=@p0 order by CodeKhanevar, Id", RegisteredVillage.CodeDy);
-        Assert.Equal(new[] { "1 علی رضایی 0499370899 1 1", "1 زهرا رضایی 0012345678 0 2", "2 حسن کریمی 0076543210 1 1" },
+        Assert.Equal(new[] { "1 علی رضایی 0499370899 True 1", "1 زهرا رضایی 0012345678 False 2", "2 حسن کریمی 0076543210 True 1" },
             afrad.Rows.Cast<DataRow>().Select(r => string.Join(" ", r.ItemArray.Select(x => x.ToString().Trim()))).ToArray());
     }
 }
@@ -321,5 +321,61 @@ public partial class JobTests
         });
         Assert.Equal(new[] { "1 1 150000", "2 1 150000" },
             Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    // J23: the support user (code 110) releases the edit locks of a household and a lookup entry
+    // open for editing (the edits are then saved), then deletes the village's data.
+    [Fact]
+    public void SupportUserReleasesLocksAndDeletesTheVillagesData()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Command(main, "buttonCommand20");
+            var kh = Tab<Frm_ER_Khanevar>(main);
+            Type(kh, "TId", "1");
+            Answering(DialogResult.Yes, () => Click(kh, "EditButton"));
+            Command(main, "buttonCommand19");
+            var nesbat = Tab<Frm_EP_Adavat>(main);
+            Type(nesbat, "TId", "1");
+            Answering(DialogResult.Yes, () => Click(nesbat, "EditButton"));
+            Assert.Equal(new[] { "True", "True" }, Rows("select Flag from Table_ER_Khanevar where code_dy=@p0 and Id=1 union all select Flag from Table_EP_Tarif where code_dy=@p0 and FormName=N'نسبت خانوادگی' and Id=1", RegisteredVillage.CodeDy));
+            Assert.Equal(new[] { "باز کردن قفل شبکه انجام شد" }, Answering(DialogResult.OK, () => Command(main, "buttonCommand28")));
+            Assert.Equal(new[] { "False", "False" }, Rows("select Flag from Table_ER_Khanevar where code_dy=@p0 and Id=1 union all select Flag from Table_EP_Tarif where code_dy=@p0 and FormName=N'نسبت خانوادگی' and Id=1", RegisteredVillage.CodeDy));
+            Answering(DialogResult.Yes, () => Click(kh, "SaveButton"));
+            Answering(DialogResult.Yes, () => Click(nesbat, "SaveToolStripButton"));
+            Answering(DialogResult.Yes, () => Command(main, "buttonCommand48"));
+        }, "110");
+        Assert.Empty(Rows("select Id from Table_ER_Khanevar where code_dy=@p0 union all select Id from Table_ER_Khanevar_Afrad where code_dy=@p0 union all select Id from Table_EP_Tarif where code_dy=@p0", RegisteredVillage.CodeDy));
+    }
+
+    // J22: the support user's permit print settings, saved through their window.
+    [Fact]
+    public void PermitPrintSettingsAreSaved()
+    {
+        InMain(main => InDialog(() => Command(main, "buttonCommand69"), setting =>
+        {
+            Click(setting, "New");
+            Field<CheckBox>(setting, "TakF2").Checked = false;
+            Field<CheckBox>(setting, "N_A5").Checked = false;
+            Type(setting, "Serial_Parvane", "2001");
+            Answering(DialogResult.Yes, () => Click(setting, "Save"));
+        }), "110");
+        Assert.Equal(new[] { "True False True 2001" }, Rows("select TakF1, TakF2, N_A4, Serial_Parvane from Table_Setting where N_A5=0"));
+    }
+
+    // J24: the about window, closed with Escape.
+    [Fact]
+    public void AboutWindowShowsTheVersionAndClosesWithEscape()
+    {
+        InMain(main => InDialog(() => Command(main, "buttonCommand11"), about =>
+        {
+            Assert.StartsWith("ورژن نرم افزار", about.Controls.Find("LabelX4", true)[0].Text);
+            Invoke(about, "OnKeyDown", new KeyEventArgs(Keys.Escape));
+            Assert.False(about.Visible);
+        }));
     }
 }

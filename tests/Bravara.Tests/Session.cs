@@ -81,9 +81,14 @@ static class Session
     /// main window for the company's registered village and this year; runs the job in it, then
     /// closes it (its tabs first).
     /// </summary>
+    static string lastUser;
+
     public static void InMain(Action<Frm_main1> job, string user = "1")
     {
         SignIn(user);
+        // Another user signs in to a program started anew: the main window reads the user as it loads.
+        if (user != lastUser) Classfrm.SForm_main1 = new Frm_main1();
+        lastUser = user;
         Form fensaro = FensaroForm("Fensaro_Frm_main");
         Frm_main1 main = Classfrm.SForm_main1;
         Exception failed = null;
@@ -107,6 +112,20 @@ static class Session
                     }
                     main.Close();
                 });
+                // A window that refuses to close (unsaved data) is hidden after a while, and the test fails.
+                int ticks = 0;
+                var watch = new Timer { Interval = 200 };
+                watch.Tick += (o, a) =>
+                {
+                    if (main.Visible && ++ticks < 15) return;
+                    watch.Stop();
+                    if (main.Visible)
+                    {
+                        failed = failed ?? new Exception("Bravara's main window did not close");
+                        main.Hide();
+                    }
+                };
+                watch.Start();
             }
         };
         timer.Start();
@@ -119,7 +138,11 @@ static class Session
     /// <summary>Presses a ribbon command of the main window.</summary>
     public static void Command(Frm_main1 main, string name)
     {
-        Field<Janus.Windows.Ribbon.CommandBase>(main, name).PerformClick();
+        var command = Field<Janus.Windows.Ribbon.CommandBase>(main, name);
+        foreach (FieldInfo f in typeof(Frm_main1).GetFields(BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public))
+            if (f.GetValue(main) is Janus.Windows.Ribbon.RibbonGroup g && g.Commands.Contains(command))
+                Assert.True(g.Visible && command.Visible, name + " is not shown");
+        command.PerformClick();
         Application.DoEvents();
     }
 
