@@ -18,8 +18,9 @@ namespace Bravara
         public Frm_AR_Avaledore()
         {
             InitializeComponent();
-           
-            
+            // The grid's columns in the order its cells are read (its layout is not in the source).
+            foreach (string column in new[] { "Id", "LastNameTag", "NameTag", "NameAvarez", "Talab", "Bedehi", "DateDaryaft", "ShomareFish", "LastName", "Name", "Avarez" })
+                Dg.RootTable.Columns.Add(column).DataMember = column;
         }
 
         private void Frm_AR_Avaledore_Shown(object sender, EventArgs e)

@@ -318,7 +318,9 @@ namespace Janus.Windows.GridEX
         public GridEXCellCollection Cells { get; private set; }
         public int RowIndex { get { return position; } }
         public int Position { get { return position; } }
-        public int AbsolutePosition { get { return position; } }
+        /// <summary>The row's place counted from 1 (the row above the data rows counts first): callers
+        /// read the current row as GetRow(AbsolutePosition - 1).</summary>
+        public int AbsolutePosition { get { return position + 1; } }
 
         /// <summary>The bound item (a DataRowView for tables).</summary>
         public object DataRow

@@ -379,3 +379,43 @@ public partial class JobTests
         }));
     }
 }
+
+public partial class JobTests
+{
+    /// <summary>Types a value into a cell of a grid's current row, as the user does, and leaves the cell.</summary>
+    static void TypeCell(Janus.Windows.GridEX.GridEX grid, int column, object value)
+    {
+        grid.CurrentColumn = grid.RootTable.Columns[column];
+        grid.SetValue(column, value);
+        Invoke(grid, "OnCellEndEdit", new DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex));
+    }
+
+    // J14: two opening balances of a resident (refuse and fence levies), typed into the grid.
+    [Fact]
+    public void OpeningBalancesAreEnteredInTheGrid()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Levies(main);
+            Command(main, "buttonCommand50");
+            var form = Tab<Frm_AR_Avaledore>(main);
+            var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+            Type(form, "TDate", "1403/01/01");
+            Invoke(Field<Control>(form, "TDate"), "OnKeyDown", new KeyEventArgs(Keys.Enter));
+            foreach (var (levy, talab) in new[] { ("زباله", "50000"), ("حصار", "70000") })
+            {
+                grid.Row = grid.RowCount - 1;
+                TypeCell(grid, 1, "کریمی");
+                TypeCell(grid, 3, levy);
+                grid.CurrentColumn = grid.RootTable.Columns[4];
+                TypeCell(grid, 4, talab);
+                grid.CurrentColumn = grid.RootTable.Columns[7];
+                Invoke(grid, "OnKeyDown", new KeyEventArgs(Keys.Enter));
+            }
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        });
+        Assert.Equal(new[] { "2 1 عوارض زباله 50000", "2 1 عوارض حصار کشی 70000" },
+            Rows("select o.LastName, o.Name, a.Name, o.Talab from Table_AR_Avaledore o join Table_AR_M_Avarez a on a.Id=o.Avarez and a.code_dy=o.code_dy where o.code_dy=@p0 order by o.Id", RegisteredVillage.CodeDy));
+    }
+}
