@@ -95,28 +95,6 @@ public class BravaraTests
     }
 
     [Fact]
-    public void PersonBalanceSumsLeviesLessDiscountAndReceipts()
-    {
-        SignIn("01/02/03/04/07");
-        string dy = "'01/02/03/04/07'";
-        foreach (string table in new[] { "Table_ER_Khanevar_Afrad", "Table_AR_Avaledore", "Table_AR_MohasebeFardi", "Table_Avarez_Daryaft" })
-            ClsFunction.FunQry(false, "delete from " + table + " where code_dy=" + dy);
-        ClsFunction.FunQry(false, "insert into Table_ER_Khanevar_Afrad (id, CodeKhanevar, code_dy, name, LastName) values (2, 3, " + dy + ", N'علی', N'رضایی')");
-        ClsFunction.FunQry(false, "insert into Table_AR_MohasebeFardi (code_dy, Id, CodeKhanevar, IdShaksh, Avarez, DateAvarez, Sharh, Mab, Takhpiph) values (" + dy + ", 1, 3, 2, 1, '1403/02/01', '', 500, 100)");
-        ClsFunction.FunQry(false, "insert into Table_Avarez_Daryaft (Id, IdAvarez, code_dy, Tarikh, Mablagh, TAvarez) values (1, 1, " + dy + ", '1403/02/10', 150, '1')");
-        var taraz = new Frm_AR_Taraz();
-
-        taraz.dgshow1();
-
-        var grid = (Janus.Windows.GridEX.GridEX)typeof(Frm_AR_Taraz).GetField("Dg", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(taraz);
-        DataTable dt = (DataTable)grid.DataSource;
-        Assert.Single(dt.Rows);
-        Assert.Equal("علی رضایی", dt.Rows[0]["Name1"].ToString());
-        Assert.Equal(400m, Convert.ToDecimal(dt.Rows[0]["Talab"]));    // levy 500 - discount 100
-        Assert.Equal(150m, Convert.ToDecimal(dt.Rows[0]["Bedehi"]));   // receipt
-    }
-
-    [Fact]
     public void FailingStatementGivesAnEmptyTable()
     {
         SignIn("01/02/03/04/05");

@@ -293,32 +293,38 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J11: the refuse levy (150000 a year) run over a year for two residents chosen in the
-    // people window (double-click), stored and computed.
+    /// <summary>
+    /// The refuse levy (150000 a year) run over a year for two residents chosen in the people
+    /// window (double-click), stored and computed (J11), once.
+    /// </summary>
+    static void GroupRun(Frm_main1 main)
+    {
+        People(main);
+        Levies(main);
+        if (Sql("select * from Table_AR_Mohasebe where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        Command(main, "buttonCommand30");
+        var form = Tab<Frm_AR_Mohasebea>(main);
+        TypeAndLeave(form, "TName", "زباله");
+        Type(form, "TAzDate", "1403/01/01");
+        Type(form, "TTaDate", "1403/12/29");
+        Type(form, "TMohlat", "30");
+        InDialog(() => Click(form, "BSelect"), ashkhas =>
+        {
+            DoubleClickRow(ashkhas, "Dg", 0);
+            DoubleClickRow(ashkhas, "Dg", 0);
+        });
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        var list = Field<Janus.Windows.GridEX.GridEX>(form, "DgList");
+        list.Row = list.RowCount - 1;
+        Invoke(list, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+        Click(form, "MohasebeButton");
+    }
+
+    // J11: a group run of the refuse levy for two residents.
     [Fact]
     public void GroupLevyRunBillsEveryResident()
     {
-        InMain(main =>
-        {
-            People(main);
-            Levies(main);
-            Command(main, "buttonCommand30");
-            var form = Tab<Frm_AR_Mohasebea>(main);
-            TypeAndLeave(form, "TName", "زباله");
-            Type(form, "TAzDate", "1403/01/01");
-            Type(form, "TTaDate", "1403/12/29");
-            Type(form, "TMohlat", "30");
-            InDialog(() => Click(form, "BSelect"), ashkhas =>
-            {
-                DoubleClickRow(ashkhas, "Dg", 0);
-                DoubleClickRow(ashkhas, "Dg", 0);
-            });
-            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
-            var list = Field<Janus.Windows.GridEX.GridEX>(form, "DgList");
-            list.Row = list.RowCount - 1;
-            Invoke(list, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
-            Click(form, "MohasebeButton");
-        });
+        InMain(GroupRun);
         Assert.Equal(new[] { "1 1 150000", "2 1 150000" },
             Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
     }
@@ -417,5 +423,29 @@ public partial class JobTests
         });
         Assert.Equal(new[] { "2 1 عوارض زباله 50000", "2 1 عوارض حصار کشی 70000" },
             Rows("select o.LastName, o.Name, a.Name, o.Talab from Table_AR_Avaledore o join Table_AR_M_Avarez a on a.Id=o.Avarez and a.code_dy=o.code_dy where o.code_dy=@p0 order by o.Id", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    // J15: the residents' balances list the group levy of each billed resident, and the ledger of one of them shows it.
+    [Fact]
+    public void BalancesAndLedgerShowTheGroupLevy()
+    {
+        InMain(main =>
+        {
+            GroupRun(main);
+            Command(main, "buttonCommand22");
+            var taraz = Tab<Frm_AR_Taraz>(main);
+            DataTable dt = (DataTable)Field<Janus.Windows.GridEX.GridEX>(taraz, "Dg").DataSource;
+            Assert.Equal(new[] { "علی رضایی 150000", "حسن کریمی 150000" },
+                dt.Rows.Cast<DataRow>().OrderBy(r => r["CodeKhanevar"].ToString()).Select(r => r["Name1"] + " " + Convert.ToInt64(r["Talab"])).ToArray());
+            Command(main, "buttonCommand4");
+            var daftar = Tab<Frm_AR_Daftar>(main);
+            TypeAndLeave(daftar, "TLastName", "کریمی");
+            Click(daftar, "LoadButton");
+            DataTable lines = (DataTable)Field<Janus.Windows.GridEX.GridEX>(daftar, "Dg").DataSource;
+            Assert.Contains("محاسبه عوارض عوارض زباله 150000", lines.Rows.Cast<DataRow>().Select(r => r["sharh1"] + " " + Convert.ToInt64(r["MablaghAvarez1"])));
+        });
     }
 }
