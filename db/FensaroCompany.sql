@@ -4872,7 +4872,7 @@ CREATE TABLE [dbo].[Table_AR_Am_Ayan_Daftarche] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Avaledore] (
-    [name] nvarchar(200) NULL,
+    [name] int NULL,
     [LastName] int NULL,
     [Avarez] smallint NULL,
     [code_dy] nvarchar(50) NULL,

@@ -428,7 +428,8 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J15: the residents' balances list the group levy of each billed resident, and the ledger of one of them shows it.
+    // J15: the residents' balances add the group levy to what each billed resident owes (with his opening
+    // balances where J14 entered them), and the ledger of one of them shows the levy.
     [Fact]
     public void BalancesAndLedgerShowTheGroupLevy()
     {
@@ -438,7 +439,8 @@ public partial class JobTests
             Command(main, "buttonCommand22");
             var taraz = Tab<Frm_AR_Taraz>(main);
             DataTable dt = (DataTable)Field<Janus.Windows.GridEX.GridEX>(taraz, "Dg").DataSource;
-            Assert.Equal(new[] { "علی رضایی 150000", "حسن کریمی 150000" },
+            long opening = Sql("select Talab from Table_AR_Avaledore where code_dy=@p0 and LastName=2 and Name=1", RegisteredVillage.CodeDy).Rows.Cast<DataRow>().Sum(r => Convert.ToInt64(r[0]));
+            Assert.Equal(new[] { "علی رضایی 150000", "حسن کریمی " + (150000 + opening) },
                 dt.Rows.Cast<DataRow>().OrderBy(r => r["CodeKhanevar"].ToString()).Select(r => r["Name1"] + " " + Convert.ToInt64(r["Talab"])).ToArray());
             Command(main, "buttonCommand4");
             var daftar = Tab<Frm_AR_Daftar>(main);
