@@ -5007,6 +5007,13 @@ CREATE TABLE [dbo].[Table_Avarez_FormName] (
 )
 GO
 
+-- The forms whose factors a levy formula takes (Frm_AR_M_Avarez_Formol lists them; ClassCreatData adds
+-- form 8 and the factors of forms 3, 5 and 8): land value (P) and the property's fence length (L) and
+-- building area (M).
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (3, N'ارزش معاملاتی اراضی')
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (5, N'مشخصات ملک')
+GO
+
 CREATE TABLE [dbo].[Table_EP_Tarif] (
     [id] int NULL,
     [FormName] nvarchar(200) NULL,
@@ -5018,12 +5025,64 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
 )
 GO
 
+-- Bravara's coefficient tables and their view, which ClassCreatData ALTERs (code_dy, NoeAvarez, the
+-- view's last shape) before its own CREATE runs, so they stand here before it: Table_ER_ZarayebList as
+-- its CREATE (the upgrade adds Active, then seeds the levy kinds by position), the others as the upgrade
+-- leaves them, with the Flag the coefficient form locks rows by.
+CREATE TABLE [dbo].[Table_ER_ZarayebList] (
+    [Id] smallint NOT NULL PRIMARY KEY,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zarayeb] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [NoeGroh] smallint NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [DateAs] nchar(10) NULL,
+    [DateTa] nchar(10) NULL,
+    [Shath] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [Flag] bit NULL DEFAULT ((0)),
+    PRIMARY KEY ([IdZ], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListElhagBeRosta] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrashAs] decimal(18, 2) NULL, [TMetrashTa] decimal(18, 2) NULL, [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListGathderakht] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMOhitBAs] decimal(6, 0) NULL, [TMOhitBTa] numeric(6, 0) NULL, [TMabAsle] decimal(15, 0) NULL, [TMabJarime] numeric(15, 0) NULL, [TSharhGderakht] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListhafari] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMabMetr] decimal(12, 0) NULL, [TSharhhafari] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListMashagel] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListTafkikarse] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrazAs] decimal(6, 0) NULL, [TMetrazTa] numeric(6, 0) NULL, [TDarsadTafkikarse] numeric(3, 2) NULL, [TSharhTafkikarse] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE VIEW [dbo].[Table_ER_ZarayebShow] AS SELECT dbo.Table_ER_Zarayeb.IdZ, dbo.Table_ER_Zarayeb.Id, dbo.Table_ER_ZarayebList.Noe, dbo.Table_ER_Zarayeb.NoeGroh, dbo.Table_ER_Zarayeb.Darsad,
+    dbo.Table_ER_Zarayeb.DateAs, dbo.Table_ER_Zarayeb.DateTa, dbo.Table_ER_Zarayeb.NoeAvarez, dbo.Table_ER_Zarayeb.code_dy
+FROM dbo.Table_ER_ZarayebList INNER JOIN dbo.Table_ER_Zarayeb ON dbo.Table_ER_ZarayebList.Id = dbo.Table_ER_Zarayeb.IdZ
+GO
+
 -- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
 -- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
 -- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
--- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_Zarayeb, Table_ER_ZarayebList and
--- Table_ER_ZaribTadilSayer are left to ClassCreatData: it seeds them with INSERT ... SELECT by position,
--- which holds only for the columns its CREATE gives them.
+-- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_ZaribTadilSayer is left to
+-- ClassCreatData: it seeds it with INSERT ... SELECT by position, which holds only for the columns its
+-- CREATE gives it.
 CREATE TABLE [dbo].[H_Table_ParvaneForm] (
     [code_dy] nvarchar(50) NOT NULL,
     [NameForm] nvarchar(200) NOT NULL,

@@ -17,6 +17,12 @@ namespace Bravara
         public Frm_AR_Am_Arse_Darsad1()
         {
             InitializeComponent();
+            // The grids' columns in the order their cells are read (their layouts are not in the source):
+            // the levy lists by Id and kind label, a list's coefficients by Id.
+            foreach (string column in new[] { "Id", "Noe", "Name", "Sharh", "NoeA" })
+                Dg.RootTable.Columns.Add(column).DataMember = column;
+            foreach (string column in new[] { "Id", "IdZ", "NoeGroh", "Darsad", "DateAs", "DateTa", "Shath", "NoeAvarez" })
+                DgDaftarche.RootTable.Columns.Add(column).DataMember = column;
         }
 
         #region form events

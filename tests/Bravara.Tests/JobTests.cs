@@ -242,7 +242,7 @@ public partial class JobTests
 {
     /// <summary>
     /// The levies through their definitions (J10): a levy of a fixed yearly amount and a levy by
-    /// formula (the levy coefficient times 2000); each gets its rule on the second tab.
+    /// formula (fence length times the levy coefficient times 100); each gets its rule on the second tab.
     /// </summary>
     static void Levies(Frm_main1 main)
     {
@@ -270,10 +270,14 @@ public partial class JobTests
         InDialog(() => Click(form, "BFormol"), formol =>
         {
             var forms = Field<Janus.Windows.GridEX.GridEX>(formol, "DgForm");
-            forms.Row = 0;
-            Invoke(forms, "OnClick", EventArgs.Empty);
-            DoubleClickRow(formol, "DgP", 0);
-            foreach (string b in new[] { "BStar", "B2", "Bsefr", "Bsefr", "Bsefr" }) Click(formol, b);
+            foreach (string factor in new[] { "مشخصات ملک", "ضرائب عوارض" })
+            {
+                forms.Row = Enumerable.Range(0, forms.RowCount).First(i => forms.GetRow(i).Cells["NameForm"].Value.ToString() == factor);
+                Invoke(forms, "OnClick", EventArgs.Empty);
+                DoubleClickRow(formol, "DgP", 0);
+                Click(formol, "BStar");
+            }
+            foreach (string b in new[] { "B1", "Bsefr", "Bsefr" }) Click(formol, b);
             Answering(DialogResult.Yes, () => Click(formol, "SaveButton"));
         });
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
@@ -287,7 +291,7 @@ public partial class JobTests
         string[] levies = Rows("select Name, NoeMablagh, Khosusiat from Table_AR_M_Avarez where code_dy=@p0 and Name in (N'عوارض زباله', N'عوارض حصار کشی') order by Id", RegisteredVillage.CodeDy);
         Assert.Equal(new[] { "عوارض زباله مبلغ ثابت دارد 1", "عوارض حصار کشی محاسبه با فرمول 1" }, levies);
         Assert.Equal(new[] { "سالانه 150000", "موردی 0" }, Rows("select n.MabnayeMohasebe, n.Mablagh from Table_AR_M_Avarez_nahvemohasebe n join Table_AR_M_Avarez a on a.Id=n.CodeAvarez and a.code_dy=n.code_dy where n.code_dy=@p0 order by a.Id", RegisteredVillage.CodeDy));
-        Assert.Equal(new[] { "B ,*,2,0,0,0" }, Rows("select FormulEn from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "L ,*,B ,*,1,0,0" }, Rows("select FormulEn from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 }
 
@@ -449,5 +453,34 @@ public partial class JobTests
             DataTable lines = (DataTable)Field<Janus.Windows.GridEX.GridEX>(daftar, "Dg").DataSource;
             Assert.Contains("محاسبه عوارض عوارض زباله 150000", lines.Rows.Cast<DataRow>().Select(r => r["sharh1"] + " " + Convert.ToInt64(r["MablaghAvarez1"])));
         });
+    }
+}
+
+public partial class JobTests
+{
+    /// <summary>The fence levy's coefficient (B) for the village's group 0 and another group, through the coefficient lists (J9), once.</summary>
+    static void Coefficients(Frm_main1 main)
+    {
+        if (Sql("select * from Table_ER_Zarayeb where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        Command(main, "buttonCommand53");
+        var form = Tab<Frm_AR_Am_Arse_Darsad1>(main);
+        var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+        DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells[1].Value.ToString() == "حصار کشی"));
+        foreach (var (group, darsad) in new[] { (0, "500"), (1, "700") })
+        {
+            Field<ComboBox>(form, "Co2").SelectedIndex = group;
+            Type(form, "TDarsad", darsad);
+            Type(form, "TAzMetrajh", "1400/01/01");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        }
+    }
+
+    // J9: the fence levy's coefficients of two groups, entered in its list.
+    [Fact]
+    public void LevyCoefficientsAreEnteredForEachGroup()
+    {
+        InMain(Coefficients);
+        Assert.Equal(new[] { "0 0 500.00 1400/01/01", "0 1 700.00 1400/01/01" },
+            Rows("select l.Noe, z.NoeGroh, z.Darsad, z.DateAs from Table_ER_Zarayeb z join Table_ER_ZarayebList l on l.Id=z.IdZ where z.code_dy=@p0 order by z.NoeGroh", RegisteredVillage.CodeDy));
     }
 }
