@@ -249,7 +249,7 @@ public partial class JobTests
         if (Sql("select * from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
         Command(main, "buttonCommand31");
         var form = Tab<Frm_AR_M_Avarez>(main);
-        foreach (var (name, kind) in new[] { ("عوارض زباله", 0), ("عوارض حصار کشی", 1) })
+        foreach (var (name, kind) in new[] { ("عوارض زباله", 0), ("عوارض حصار کشی و دیوار کشی", 1) })
         {
             Type(form, "TName", name);
             Field<ComboBox>(form, "CoMablagh").SelectedIndex = kind;
@@ -263,7 +263,7 @@ public partial class JobTests
         Type(form, "TmablaghSabet", "150000");
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
         Field<DevComponents.DotNetBar.TabControl>(form, "tab1").SelectedTabIndex = 0;
-        DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells["Name"].Value.ToString() == "عوارض حصار کشی"));
+        DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells["Name"].Value.ToString() == "عوارض حصار کشی و دیوار کشی"));
         Type(form, "TDateSodur", "1403/01/01");
         Type(form, "TDateEjra", "1403/01/01");
         Field<ComboBox>(form, "CoMabnayemohasebe").SelectedIndex = 3;
@@ -288,8 +288,8 @@ public partial class JobTests
     public void LeviesAreDefinedWithTheirRulesAndFormula()
     {
         InMain(Levies);
-        string[] levies = Rows("select Name, NoeMablagh, Khosusiat from Table_AR_M_Avarez where code_dy=@p0 and Name in (N'عوارض زباله', N'عوارض حصار کشی') order by Id", RegisteredVillage.CodeDy);
-        Assert.Equal(new[] { "عوارض زباله مبلغ ثابت دارد 1", "عوارض حصار کشی محاسبه با فرمول 1" }, levies);
+        string[] levies = Rows("select Name, NoeMablagh, Khosusiat from Table_AR_M_Avarez where code_dy=@p0 and Name in (N'عوارض زباله', N'عوارض حصار کشی و دیوار کشی') order by Id", RegisteredVillage.CodeDy);
+        Assert.Equal(new[] { "عوارض زباله مبلغ ثابت دارد 1", "عوارض حصار کشی و دیوار کشی محاسبه با فرمول 1" }, levies);
         Assert.Equal(new[] { "سالانه 150000", "موردی 0" }, Rows("select n.MabnayeMohasebe, n.Mablagh from Table_AR_M_Avarez_nahvemohasebe n join Table_AR_M_Avarez a on a.Id=n.CodeAvarez and a.code_dy=n.code_dy where n.code_dy=@p0 order by a.Id", RegisteredVillage.CodeDy));
         Assert.Equal(new[] { "L ,*,B ,*,1,0,0" }, Rows("select FormulEn from Table_AR_M_Avarez_Formul where code_dy=@p0", RegisteredVillage.CodeDy));
     }
@@ -425,7 +425,7 @@ public partial class JobTests
             }
             Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
         });
-        Assert.Equal(new[] { "2 1 عوارض زباله 50000", "2 1 عوارض حصار کشی 70000" },
+        Assert.Equal(new[] { "2 1 عوارض زباله 50000", "2 1 عوارض حصار کشی و دیوار کشی 70000" },
             Rows("select o.LastName, o.Name, a.Name, o.Talab from Table_AR_Avaledore o join Table_AR_M_Avarez a on a.Id=o.Avarez and a.code_dy=o.code_dy where o.code_dy=@p0 order by o.Id", RegisteredVillage.CodeDy));
     }
 }
@@ -443,9 +443,11 @@ public partial class JobTests
             Command(main, "buttonCommand22");
             var taraz = Tab<Frm_AR_Taraz>(main);
             DataTable dt = (DataTable)Field<Janus.Windows.GridEX.GridEX>(taraz, "Dg").DataSource;
-            long opening = Sql("select Talab from Table_AR_Avaledore where code_dy=@p0 and LastName=2 and Name=1", RegisteredVillage.CodeDy).Rows.Cast<DataRow>().Sum(r => Convert.ToInt64(r[0]));
-            Assert.Equal(new[] { "علی رضایی 150000", "حسن کریمی " + (150000 + opening) },
-                dt.Rows.Cast<DataRow>().OrderBy(r => r["CodeKhanevar"].ToString()).Select(r => r["Name1"] + " " + Convert.ToInt64(r["Talab"])).ToArray());
+            // What each resident owes: the group levy (150000), with his opening balances and individual levies where other jobs entered them.
+            long Owed(int kh, int id) => 150000 + Rows("select Talab from Table_AR_Avaledore where code_dy=@p0 and LastName=@p1 and Name=@p2 union all select Mab-Takhpiph from Table_AR_MohasebeFardi where code_dy=@p0 and CodeKhanevar=@p1 and IdShaksh=@p2", RegisteredVillage.CodeDy, kh, id).Sum(v => (long)decimal.Parse(v));
+            var talab = dt.Rows.Cast<DataRow>().ToDictionary(r => r["Name1"].ToString(), r => Convert.ToInt64(r["Talab"]));
+            Assert.Equal(Owed(1, 1), talab["علی رضایی"]);
+            Assert.Equal(Owed(2, 1), talab["حسن کریمی"]);
             Command(main, "buttonCommand4");
             var daftar = Tab<Frm_AR_Daftar>(main);
             TypeAndLeave(daftar, "TLastName", "کریمی");
@@ -482,5 +484,41 @@ public partial class JobTests
         InMain(Coefficients);
         Assert.Equal(new[] { "0 0 500.00 1400/01/01", "0 1 700.00 1400/01/01" },
             Rows("select l.Noe, z.NoeGroh, z.Darsad, z.DateAs from Table_ER_Zarayeb z join Table_ER_ZarayebList l on l.Id=z.IdZ where z.code_dy=@p0 order by z.NoeGroh", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    /// <summary>Picks the row of a picker's grid whose cell holds the text, and presses its select button.</summary>
+    static void Pick(Form picker, string grid, int column, string text, string button)
+    {
+        var g = Field<Janus.Windows.GridEX.GridEX>(picker, grid);
+        g.Row = Enumerable.Range(0, g.RowCount).First(i => g.GetRow(i).Cells[column].Value.ToString().Trim() == text);
+        Click(picker, button);
+    }
+
+    // J12: the fence levy of two residents, each by the length of their fence (L * B * 100, B = 5).
+    [Fact]
+    public void IndividualFenceLevyFollowsTheLengthEntered()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Levies(main);
+            Coefficients(main);
+            Command(main, "buttonCommand57");
+            var form = Tab<Frm_AR_MohasebeFardi>(main);
+            foreach (var (name, length) in new[] { ("حسن", "120"), ("زهرا", "80") })
+            {
+                InDialog(() => Click(form, "buttonX2"), picker => Pick(picker, "Dg", 1, "عوارض حصار کشی و دیوار کشی", "ApplyButton"));
+                InDialog(() => Invoke(Field<Control>(form, "TNameShakhash"), "OnKeyDown", new KeyEventArgs(Keys.F1)),
+                    picker => Pick(picker, "Dg", 2, name, "ToolStripButton1"));
+                Type(form, "TL", length);
+                Click(form, "BtnMohasebe");
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "2 1 120.00 60000", "1 2 80.00 40000" },
+            Rows("select CodeKhanevar, IdShaksh, ToleHesar, Mab from Table_AR_MohasebeFardi where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 }
