@@ -5193,7 +5193,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Kh] (
     [LastNameMalek] nvarchar(200) NULL,
     [flag] bit NULL,
     [NoeZamin] nvarchar(50) NULL,
-    [NoeSakhteman] bigint NULL
+    [NoeSakhteman] bigint NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -5207,7 +5208,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Om] (
     [MasahatAyanZ] nvarchar(50) NULL,
     [parvaneDarad] int NULL,
     [flag] bit NULL,
-    [NoeZamin] nvarchar(50) NULL
+    [NoeZamin] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 

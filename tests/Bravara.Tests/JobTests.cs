@@ -522,3 +522,30 @@ public partial class JobTests
             Rows("select CodeKhanevar, IdShaksh, ToleHesar, Mab from Table_AR_MohasebeFardi where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    // J5: a public and a private premises, each with a resident in charge and its type.
+    [Fact]
+    public void PremisesAreRegisteredWithTheResidentInCharge()
+    {
+        InMain(main =>
+        {
+            People(main);
+            Lookup(main, "buttonCommand16", "مسجد", "مغازه");
+            Lookup(main, "buttonCommand3", "آجری");
+            foreach (var (command, noe) in new[] { ("buttonCommand23", "مسجد"), ("buttonCommand21", "مغازه") })
+            {
+                Command(main, command);
+                var form = Tab<Frm_ER_Amaken_OM>(main);
+                TypeAndLeave(form, "TLastNameMasul", "کریمی");
+                TypeAndLeave(form, "TNoe", noe);
+                if (form is Frm_ER_Amaken_Kh) TypeAndLeave(form, "TNoeSakhteman", "آجری");
+                Type(form, "TAddress", "میدان " + noe);
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "1 2 1 1 میدان مسجد" }, Rows("select Id, LastNameMasul, NameMasul, NoeZamin, Address from Table_ER_Amaken_Om where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 2 1 2 1 میدان مغازه" }, Rows("select Id, LastNameMalekM, NameMalekM, NoeZamin, NoeSakhteman, Address from Table_ER_Amaken_Kh where code_dy=@p0", RegisteredVillage.CodeDy));
+    }
+}
