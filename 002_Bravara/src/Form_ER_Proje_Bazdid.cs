@@ -1,16 +1,14 @@
-using System.Windows.Forms;
-
 namespace Bravara
 {
-    /// <summary>Inspections of a civil project (H_Table_Proje_Bazdid), opened from Form_ER_Proje with the project's IdP.</summary>
-    public partial class Form_ER_Proje_Bazdid : Form
+    /// <summary>Visits to a civil project (H_Table_Proje_Bazdid), opened from Form_ER_Proje with the project's IdP:
+    /// date, start and end time, subject, remark, one row each.</summary>
+    public partial class Form_ER_Proje_Bazdid : Form_ER_Proje_Afrad
     {
-        public string IdP = "";
+        protected override string Table { get { return "H_Table_Proje_Bazdid"; } }
 
-        public Form_ER_Proje_Bazdid()
+        public Form_ER_Proje_Bazdid() : base(new[] { "DateB", "SaatS1", "SaatS2", "SaatP1", "SaatP2", "Mozo", "Sharh" })
         {
-            Text = "بازدید پروژه";
-            RightToLeft = RightToLeft.Yes;
+            Text = "بازدید از پروژه";
         }
     }
 }

@@ -549,3 +549,40 @@ public partial class JobTests
         Assert.Equal(new[] { "1 2 1 2 1 میدان مغازه" }, Rows("select Id, LastNameMalekM, NameMalekM, NoeZamin, NoeSakhteman, Address from Table_ER_Amaken_Kh where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    // J20: a civil project with two helpers and a visit, through the project form's helper and visit windows.
+    [Fact]
+    public void ProjectIsRegisteredWithItsHelpersAndVisits()
+    {
+        InMain(main =>
+        {
+            Command(main, "buttonCommand62");
+            var form = Tab<Form_ER_Proje>(main);
+            Type(form, "Name", "آسفالت کوچه");
+            Type(form, "MabB", "5000000");
+            Type(form, "DateS", "1403/02/01");
+            InDialog(() => Click(form, "buttonX2"), afrad =>
+            {
+                foreach (var (name, amount) in new[] { ("حسن کریمی", "200000"), ("علی رضایی", "300000") })
+                {
+                    afrad.Controls.Find("TName", true)[0].Text = name;
+                    afrad.Controls.Find("TNoeK", true)[0].Text = "نقدی";
+                    afrad.Controls.Find("TMab", true)[0].Text = amount;
+                    Answering(DialogResult.Yes, () => Click(afrad, "SaveButton"));
+                }
+            });
+            InDialog(() => Click(form, "buttonX1"), bazdid =>
+            {
+                bazdid.Controls.Find("TDateB", true)[0].Text = "1403/03/01";
+                bazdid.Controls.Find("TMozo", true)[0].Text = "بازدید بخشدار";
+                Answering(DialogResult.Yes, () => Click(bazdid, "SaveButton"));
+            });
+            Answering(DialogResult.Yes, () => Click(form, "SaveToolStripButton"));
+        });
+        Assert.Equal(new[] { "1 آسفالت کوچه 5000000 1403/02/01" }, Rows("select Id, Name, MabB, DateS from H_Table_Proje where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 حسن کریمی 200000", "1 2 علی رضایی 300000" }, Rows("select IdP, Id, Name, Mab from H_Table_Proje_Afrad where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 1403/03/01 بازدید بخشدار" }, Rows("select IdP, Id, DateB, Mozo from H_Table_Proje_Bazdid where code_dy=@p0", RegisteredVillage.CodeDy));
+    }
+}
