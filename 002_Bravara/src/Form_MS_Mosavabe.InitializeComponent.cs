@@ -286,6 +286,7 @@ namespace Bravara
             this.Dg5.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Dg5_KeyDown);
             this.Dg5.CellEdited += new Janus.Windows.GridEX.ColumnActionEventHandler(this.Dg5_CellEdited);
             this.KeyPreview = true;
+            this.Shown += new System.EventHandler(this.Form_EP_Adavat_Shown);
             this.KeyDown += new System.Windows.Forms.KeyEventHandler(this.Form_EP_Adavat_KeyDown);
             this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.Form_EP_Adavat_FormClosing);
             this.TabItem1.AttachedControl = this.TabControlPanel1;

@@ -586,3 +586,29 @@ public partial class JobTests
         Assert.Equal(new[] { "1 1 1403/03/01 بازدید بخشدار" }, Rows("select IdP, Id, DateB, Mozo from H_Table_Proje_Bazdid where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 }
+
+public partial class JobTests
+{
+    // J19: two council meetings through the new-meeting window; the meetings list shows them and opens one.
+    [Fact]
+    public void MeetingsAreHeldAndListed()
+    {
+        InMain(main =>
+        {
+            foreach (var (date, title) in new[] { ("1403/04/01", "بودجه سال"), ("1403/05/01", "آسفالت معابر") })
+                InDialog(() => Command(main, "buttonCommand66"), meeting =>
+                {
+                    Type(meeting, "DateJs", date);
+                    Type(meeting, "OnvanJs", title);
+                    Type(meeting, "Mahal", "دفتر دهیاری");
+                    Answering(DialogResult.Yes, () => Click(meeting, "SaveToolStripButton"));
+                });
+            Command(main, "buttonCommand63");
+            var list = Tab<Form_MS_JalaseA>(main);
+            var grid = Field<Janus.Windows.GridEX.GridEX>(list, "Dg");
+            Assert.Equal(new[] { "1403/04/01 بودجه سال", "1403/05/01 آسفالت معابر" },
+                Enumerable.Range(0, grid.RowCount).Select(i => grid.GetRow(i).Cells[1].Value + " " + grid.GetRow(i).Cells[2].Value).ToArray());
+            InDialog(() => DoubleClickRow(list, "Dg", 1), meeting => Assert.Equal("آسفالت معابر", Field<Control>(meeting, "OnvanJs").Text));
+        });
+    }
+}
