@@ -16,8 +16,11 @@ Public Module modPublic
     Public mali_shardari_in_internet As Boolean
     ''' <summary>The session mark written to User_Sys.Flag at sign-in (one session per user).</summary>
     Public FlagKarbar As Integer
-    ''' <summary>The vendor's customer database (versions and licences).</summary>
-    Public cone As New SqlConnection
+    ''' <summary>
+    ''' The vendor's customer database (versions, licences, SMS credit), FENSARO_Dabirkhane on the server
+    ''' of appSetting Fensaro.VendorServer: this machine unless set.
+    ''' </summary>
+    Public cone As New SqlConnection("server=" & If(System.Configuration.ConfigurationManager.AppSettings("Fensaro.VendorServer"), "127.0.0.1") & "; database=FENSARO_Dabirkhane ;user id =fensaro ; password= ")
     ''' <summary>The central reports database (CalriRoRAD).</summary>
     Public conRAD As New SqlConnection
     ''' <summary>The warehouse database (set_data.DatabaseNameAnbar).</summary>

@@ -46,9 +46,10 @@ Public Module set_data
     Public BSH As Integer
     Public shorab As String = "0"
     Public SabtDarkhatKharid As String = ""
-    Public TelSms As String = ""
-    Public RamzSms As String = ""
-    Public NameSms As String = ""
+    ''' <summary>The SMS panel account texts are sent through (appSettings Fensaro.TelSms, Fensaro.RamzSms, Fensaro.NameSms: user, password, sender number).</summary>
+    Public TelSms As String = If(System.Configuration.ConfigurationManager.AppSettings("Fensaro.TelSms"), "")
+    Public RamzSms As String = If(System.Configuration.ConfigurationManager.AppSettings("Fensaro.RamzSms"), "")
+    Public NameSms As String = If(System.Configuration.ConfigurationManager.AppSettings("Fensaro.NameSms"), "")
 
     ''' <summary>The customer id.</summary>
     Public Function getidk() As String

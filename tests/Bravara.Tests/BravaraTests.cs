@@ -49,24 +49,6 @@ public class BravaraTests
     }
 
     [Fact]
-    public void SmsIsSentThroughTheWebServiceOnThisMachine()
-    {
-        string record = Path.GetTempFileName();
-        using (var service = new SmsServiceStandIn.SmsService(18085, record))
-        {
-            var client = new Bravara.mesapak.api.ISmsService { Url = service.Url };
-            string[] ids = client.SendMessage("user", "pass", "3000", new[] { "09120000001", "12" }, "قبض عوارض لغو=11", 1);
-            Assert.True(ids[0].Length >= 4);   // the program's rule: a shorter answer is a failure
-            Assert.True(ids[1].Length < 4);
-            string[] refused = client.SendMessage("", "", "3000", new[] { "09120000001" }, "x", 1);
-            Assert.True(refused[0].Length < 4);
-        }
-        string[] lines = File.ReadAllLines(record);
-        Assert.Single(lines);
-        Assert.Equal(new[] { "3000", "09120000001", "قبض عوارض لغو=11" }, lines[0].Split('\t').Skip(1).ToArray());
-    }
-
-    [Fact]
     public void StartUpgradeCreatesTheLevyTablesAndSeedsTheLevyKindsOnce()
     {
         SignIn("04/01/01/01/01");

@@ -1,5 +1,6 @@
 using System;
 using System.Data;
+using System.IO;
 using System.Linq;
 using System.Windows.Forms;
 using Bravara;
@@ -59,6 +60,7 @@ public partial class JobTests
                 Type(afrad, "TCodemelli", m[2]);
                 Type(afrad, "TShomareShenasname", "12");
                 Type(afrad, "TDateTavallod", "1360/01/01");
+                Type(afrad, "TMobile", m[4]);
                 Answering(DialogResult.Yes, () => Click(afrad, "SaveButton"));
             }
         });
@@ -76,8 +78,8 @@ public partial class JobTests
             Type(nesbat, "TName", name);
             Answering(DialogResult.Yes, () => Click(nesbat, "SaveToolStripButton"));
         }
-        Household(main, "خیابان امام", new[] { "علی", "رضایی", "0499370899", "1" }, new[] { "زهرا", "رضایی", "0012345678", "2" });
-        Household(main, "کوچه باغ", new[] { "حسن", "کریمی", "0076543210", "1" });
+        Household(main, "خیابان امام", new[] { "علی", "رضایی", "0499370899", "1", "09120000001" }, new[] { "زهرا", "رضایی", "0012345678", "2", "09120000002" });
+        Household(main, "کوچه باغ", new[] { "حسن", "کریمی", "0076543210", "1", "09120000003" });
     }
 
     // J3: two households, the first with two members, through the register and its members window.
@@ -610,5 +612,52 @@ public partial class JobTests
                 Enumerable.Range(0, grid.RowCount).Select(i => grid.GetRow(i).Cells[1].Value + " " + grid.GetRow(i).Cells[2].Value).ToArray());
             InDialog(() => DoubleClickRow(list, "Dg", 1), meeting => Assert.Equal("آسفالت معابر", Field<Control>(meeting, "OnvanJs").Text));
         });
+    }
+}
+
+public partial class JobTests
+{
+    // J21: a text to two residents reaches the SMS service on this machine, is recorded in the
+    // vendor's database against the customer's credit (which the customer bought: the test sets it),
+    // and the sent-SMS report lists it.
+    [Fact]
+    public void TextReachesResidentsAndIsReported()
+    {
+        string record = Path.GetTempFileName();
+        using (var service = new SmsServiceStandIn.SmsService(8085, record))
+        {
+            SignIn();
+            Vendor("insert into Table_Moshtariyan (Id, SoftName, SmsKharid) values (@p0, N'اطلاعات دهیاری و دبیرخانه', 10)", Fensaro.set_data.TIdkaB);
+            InMain(main =>
+            {
+                People(main);
+                Command(main, "buttonCommand55");
+                var form = Tab<Frm_ER_SMS>(main);
+                var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+                Field<ComboBox>(form, "C1").SelectedIndex = 2;
+                foreach (int i in new[] { 0, 1 }) grid.GetRow(i).Cells[3].Value = true;
+                Type(form, "RSms", "جلسه شورا پنجشنبه");
+                Assert.Contains("ارسال پیام انجام شد", Answering(DialogResult.Yes, () => Click(form, "LoadButton")));
+                Command(main, "buttonCommand56");
+                var riz = Tab<Frm_AR_SMS_Riz>(main);
+                Assert.Equal(2, ((DataTable)Field<Janus.Windows.GridEX.GridEX>(riz, "Dg").DataSource).Rows.Count);
+            });
+        }
+        Assert.Equal(new[] { "09120000001 جلسه شورا پنجشنبه لغو=11", "09120000003 جلسه شورا پنجشنبه لغو=11" },
+            File.ReadAllLines(record).Select(l => string.Join(" ", l.Split('\t').Skip(2))).ToArray());
+        Assert.Equal("2", Vendor("select Sms from Table_Moshtariyan").Rows[0][0].ToString());
+    }
+
+    static DataTable Vendor(string sql, params object[] args)
+    {
+        using (var c = new System.Data.SqlClient.SqlConnection(Company.Replace("FensaroCompany", "FENSARO_Dabirkhane")))
+        {
+            c.Open();
+            var cmd = new System.Data.SqlClient.SqlCommand(sql, c);
+            for (int i = 0; i < args.Length; i++) cmd.Parameters.AddWithValue("@p" + i, args[i]);
+            var dt = new DataTable();
+            using (var r = cmd.ExecuteReader()) dt.Load(r);
+            return dt;
+        }
     }
 }

@@ -36,9 +36,9 @@ static class Session
     }
 
     /// <summary>
-    /// Fensaro's sign-in (Frm_vorod): the program runs in its folder; the system and company
-    /// connections, the server, today's date, the user; the licence check has set the village
-    /// module's flag.
+    /// Fensaro's sign-in (Frm_vorod, and the main window's Shown): the program runs in its folder;
+    /// the system and company connections, the server, today's date, the user, the customer id the
+    /// install carries (shercat.TIdk); the licence check has set the village module's flag.
     /// </summary>
     public static void SignIn(string user = "1") { SignInFensaro(user); }
 
@@ -65,6 +65,7 @@ static class Session
         Fensaro.modPublic.user_name = user;
         Fensaro.modPublic.dRemoteDate = DateTime.Now;
         Fensaro.set_narmafzar.system_InfoDeh = true;
+        Fensaro.set_data.TIdkaB = "1";
         FensaroForm("Frm_vorod").Controls.Find("t1", true)[0].Text = user;
     }
 
@@ -93,6 +94,7 @@ static class Session
         Frm_main1 main = Classfrm.SForm_main1;
         Exception failed = null;
         bool ran = false;
+        Timer watch = null;
         var timer = new Timer { Interval = 100 };
         timer.Tick += (s, e) =>
         {
@@ -114,7 +116,7 @@ static class Session
                 });
                 // A window that refuses to close (unsaved data) is hidden after a while, and the test fails.
                 int ticks = 0;
-                var watch = new Timer { Interval = 200 };
+                watch = new Timer { Interval = 200 };
                 watch.Tick += (o, a) =>
                 {
                     if (main.Visible && ++ticks < 15) return;
@@ -131,6 +133,7 @@ static class Session
         timer.Start();
         Invoke(fensaro, "ButtonX9_Click", null, EventArgs.Empty);
         timer.Dispose();
+        watch?.Dispose();
         Assert.True(ran, "Bravara's main window did not open");
         if (failed != null) throw new Exception(failed.Message, failed);
     }
