@@ -28,6 +28,9 @@ namespace Bravara
         public Frm_parvaneForm1()
 		{
 			InitializeComponent();
+            // The grid's columns in the order its readers take them: the Id second, the Word, PDF and attachment links fifth to seventh.
+            foreach (string column in new[] { "Date", "Id", "Name", "CodeMeli", "a", "b", "c" })
+                Dg.RootTable.Columns.Add(column).DataMember = column;
 
 
 		}

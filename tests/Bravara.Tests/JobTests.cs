@@ -661,3 +661,44 @@ public partial class JobTests
         }
     }
 }
+
+public partial class JobTests
+{
+    // J17: two land-ownership certificates (issuing forms) written in Word from their template and
+    // stored with the document; the second one's document is opened again and printed to PDF.
+    [Fact]
+    public void PermitFormsAreStoredWithTheirDocument()
+    {
+        string pdf = Path.Combine(Bin, "Temporary", "MatnName", "1", "a3aa2.pdf");
+        InMain(main =>
+        {
+            Command(main, "buttonCommand59");
+            var form = Tab<Frm_parvaneForm1>(main);
+            Field<ComboBox>(form, "comboBox1").SelectedIndex = 2;
+            foreach (var (name, family, code) in new[] { ("علی", "رضایی", "0499370899"), ("حسن", "کریمی", "0076543210") })
+            {
+                Type(form, "TName", name);
+                Type(form, "TFamili", family);
+                Type(form, "TCodeMeli", code);
+                // Word opens the form's document, made from the template (no program here opens a .docx).
+                try { Click(form, "buttonX2"); } catch (System.ComponentModel.Win32Exception) { }
+                Answering(DialogResult.Yes, () => Click(form, "SaveToolStripButton"));
+            }
+            var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+            grid.Row = 1;
+            foreach (int link in new[] { 4, 5 })
+            {
+                grid.CurrentColumn = grid.RootTable.Columns[link];
+                Invoke(grid, "OnClick", EventArgs.Empty);
+            }
+            Assert.True(File.Exists(pdf));
+        });
+        var rows = Sql("select Id, NameShakhs, FamiliShakhs, CodeMeli, FileWord from H_Table_ParvaneForm where NameForm=N'گواهی مالکیت زمین' and Noe=0 and code_dy=@p0 order by Id", RegisteredVillage.CodeDy);
+        Assert.Equal(new[] { "1 علی رضایی 0499370899", "2 حسن کریمی 0076543210" },
+            rows.Rows.Cast<DataRow>().Select(r => r[0] + " " + r[1] + " " + r[2] + " " + r[3]).ToArray());
+        foreach (DataRow r in rows.Rows)
+            using (var docx = new System.IO.Compression.ZipArchive(new MemoryStream((byte[])r["FileWord"])))
+            using (var xml = new StreamReader(docx.GetEntry("word/document.xml").Open()))
+                Assert.Contains("گواهی مالکیت زمین", xml.ReadToEnd());
+    }
+}
