@@ -48,7 +48,7 @@ CREATE TABLE [dbo].[amzakonadegan] (
     [code_dy] nvarchar(50) NULL,
     [AsKarbar] nvarchar(50) NULL,
     [AsEmza] nvarchar(50) NULL,
-    [amza] nvarchar(50) NULL
+    [amza] image NULL
 )
 GO
 
@@ -1231,7 +1231,25 @@ CREATE TABLE [dbo].[H_Table_Parvane] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL
+    [code_da] nvarchar(50) NULL,
+    [noeparvane] nvarchar(50) NULL,
+    [ShParvane] nvarchar(50) NULL,
+    [ZaminId] bigint NULL,
+    [nameMalek] nvarchar(50) NULL,
+    [FamilMalek] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand] nvarchar(50) NULL,
+    [ShShenasnameM] nvarchar(50) NULL,
+    [ShMeli] nvarchar(50) NULL,
+    [nameMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [FamilMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShShenasnameM2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShMeli2] nvarchar(50) NOT NULL DEFAULT (''),
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''/0.
+    [Ersal] bit NOT NULL DEFAULT ((0)), [ErsalKonande] int NOT NULL DEFAULT ((0)), [ErsalTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [Tayed] bit NOT NULL DEFAULT ((0)), [TayedKonande] int NOT NULL DEFAULT ((0)), [TayedTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [nameVakil2] nvarchar(50) NOT NULL DEFAULT (''), [ShVekalat2] nvarchar(50) NOT NULL DEFAULT (''),
+    [SadreAs2] nvarchar(50) NOT NULL DEFAULT (''), [noeMelkiyat2] nvarchar(50) NOT NULL DEFAULT (''), [FileNmae] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -1264,7 +1282,26 @@ CREATE TABLE [dbo].[H_Table_Parvane4] (
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
     [code_da] nvarchar(50) NULL,
-    [tttt107] nvarchar(500) NULL
+    [tttt107] nvarchar(500) NULL,
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''.
+    [TTTT1] nvarchar(50) NOT NULL DEFAULT (''), [TTTT2] nvarchar(50) NOT NULL DEFAULT (''), [TTTT3] nvarchar(50) NOT NULL DEFAULT (''), [TTTT4] nvarchar(50) NOT NULL DEFAULT (''), [TTTT5] nvarchar(50) NOT NULL DEFAULT (''), [TTTT6] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT7] nvarchar(50) NOT NULL DEFAULT (''), [TTTT8] nvarchar(50) NOT NULL DEFAULT (''), [TTTT9] nvarchar(50) NOT NULL DEFAULT (''), [TTTT10] nvarchar(50) NOT NULL DEFAULT (''), [TTTT11] nvarchar(50) NOT NULL DEFAULT (''), [TTTT12] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT13] nvarchar(50) NOT NULL DEFAULT (''), [TTTT14] nvarchar(50) NOT NULL DEFAULT (''), [TTTT15] nvarchar(50) NOT NULL DEFAULT (''), [TTTT16] nvarchar(50) NOT NULL DEFAULT (''), [TTTT17] nvarchar(50) NOT NULL DEFAULT (''), [TTTT18] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT19] nvarchar(50) NOT NULL DEFAULT (''), [TTTT20] nvarchar(50) NOT NULL DEFAULT (''), [TTTT21] nvarchar(50) NOT NULL DEFAULT (''), [TTTT22] nvarchar(50) NOT NULL DEFAULT (''), [TTTT23] nvarchar(50) NOT NULL DEFAULT (''), [TTTT24] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT25] nvarchar(50) NOT NULL DEFAULT (''), [TTTT26] nvarchar(50) NOT NULL DEFAULT (''), [TTTT27] nvarchar(50) NOT NULL DEFAULT (''), [TTTT28] nvarchar(50) NOT NULL DEFAULT (''), [TTTT29] nvarchar(50) NOT NULL DEFAULT (''), [TTTT30] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT31] nvarchar(50) NOT NULL DEFAULT (''), [TTTT32] nvarchar(50) NOT NULL DEFAULT (''), [TTTT33] nvarchar(50) NOT NULL DEFAULT (''), [TTTT34] nvarchar(50) NOT NULL DEFAULT (''), [TTTT35] nvarchar(50) NOT NULL DEFAULT (''), [TTTT36] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT37] nvarchar(50) NOT NULL DEFAULT (''), [TTTT38] nvarchar(50) NOT NULL DEFAULT (''), [TTTT39] nvarchar(50) NOT NULL DEFAULT (''), [TTTT40] nvarchar(50) NOT NULL DEFAULT (''), [TTTT41] nvarchar(50) NOT NULL DEFAULT (''), [TTTT42] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT43] nvarchar(50) NOT NULL DEFAULT (''), [TTTT44] nvarchar(50) NOT NULL DEFAULT (''), [TTTT45] nvarchar(50) NOT NULL DEFAULT (''), [TTTT46] nvarchar(50) NOT NULL DEFAULT (''), [TTTT47] nvarchar(50) NOT NULL DEFAULT (''), [TTTT48] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT49] nvarchar(50) NOT NULL DEFAULT (''), [TTTT50] nvarchar(50) NOT NULL DEFAULT (''), [TTTT51] nvarchar(50) NOT NULL DEFAULT (''), [TTTT52] nvarchar(50) NOT NULL DEFAULT (''), [TTTT53] nvarchar(50) NOT NULL DEFAULT (''), [TTTT54] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT55] nvarchar(50) NOT NULL DEFAULT (''), [TTTT56] nvarchar(50) NOT NULL DEFAULT (''), [TTTT57] nvarchar(50) NOT NULL DEFAULT (''), [TTTT58] nvarchar(50) NOT NULL DEFAULT (''), [TTTT59] nvarchar(50) NOT NULL DEFAULT (''), [TTTT60] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT61] nvarchar(50) NOT NULL DEFAULT (''), [TTTT62] nvarchar(50) NOT NULL DEFAULT (''), [TTTT63] nvarchar(50) NOT NULL DEFAULT (''), [TTTT64] nvarchar(50) NOT NULL DEFAULT (''), [TTTT65] nvarchar(50) NOT NULL DEFAULT (''), [TTTT66] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT67] nvarchar(50) NOT NULL DEFAULT (''), [TTTT68] nvarchar(50) NOT NULL DEFAULT (''), [TTTT69] nvarchar(50) NOT NULL DEFAULT (''), [TTTT70] nvarchar(50) NOT NULL DEFAULT (''), [TTTT71] nvarchar(50) NOT NULL DEFAULT (''), [TTTT72] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT73] nvarchar(50) NOT NULL DEFAULT (''), [TTTT74] nvarchar(50) NOT NULL DEFAULT (''), [TTTT75] nvarchar(50) NOT NULL DEFAULT (''), [TTTT76] nvarchar(50) NOT NULL DEFAULT (''), [TTTT77] nvarchar(50) NOT NULL DEFAULT (''), [TTTT78] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT79] nvarchar(50) NOT NULL DEFAULT (''), [TTTT80] nvarchar(50) NOT NULL DEFAULT (''), [TTTT81] nvarchar(50) NOT NULL DEFAULT (''), [TTTT82] nvarchar(50) NOT NULL DEFAULT (''), [TTTT83] nvarchar(50) NOT NULL DEFAULT (''), [TTTT84] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT85] nvarchar(50) NOT NULL DEFAULT (''), [TTTT86] nvarchar(50) NOT NULL DEFAULT (''), [TTTT87] nvarchar(50) NOT NULL DEFAULT (''), [TTTT88] nvarchar(50) NOT NULL DEFAULT (''), [TTTT89] nvarchar(50) NOT NULL DEFAULT (''), [TTTT90] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT91] nvarchar(50) NOT NULL DEFAULT (''), [TTTT92] nvarchar(50) NOT NULL DEFAULT (''), [TTTT93] nvarchar(50) NOT NULL DEFAULT (''), [TTTT94] nvarchar(50) NOT NULL DEFAULT (''), [TTTT95] nvarchar(50) NOT NULL DEFAULT (''), [TTTT96] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT97] nvarchar(50) NOT NULL DEFAULT (''), [TTTT98] nvarchar(50) NOT NULL DEFAULT (''), [TTTT99] nvarchar(50) NOT NULL DEFAULT (''), [TTTT100] nvarchar(50) NOT NULL DEFAULT (''), [TTTT101] nvarchar(50) NOT NULL DEFAULT (''), [TTTT102] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT103] nvarchar(50) NOT NULL DEFAULT (''), [TTTT104] nvarchar(50) NOT NULL DEFAULT (''), [TTTT105] nvarchar(50) NOT NULL DEFAULT (''), [TTTT106] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 

@@ -159,7 +159,7 @@ namespace Bravara
             System.Drawing.Bitmap v = new System.Drawing.Bitmap(barcodeWriter.Write("http://portal.example/DefaultA.aspx"));
             // The Temporary folder is resolved against the current working directory and must
             // already exist, or Save throws. The file is overwritten on every call.
-            v.Save(System.IO.Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            v.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
             byte[] bytes;
             

@@ -188,7 +188,7 @@ namespace Bravara
             var v = new System.Drawing.Bitmap(y);
             // The Temporary folder under the current directory must already exist; Bitmap.Save
             // does not create it.
-            v.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            v.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] img;
 
             // If the saved bitmap cannot be read back, the method returns before anything is shown

@@ -106,7 +106,7 @@ namespace Bravara
             // The bitmap goes through a file under the working directory's Temporary folder
             // because the report reads the image as bytes from a table. If that folder is missing,
             // Save throws before the guarded read below.
-            barcodeBitmap2.Save(System.IO.Directory.GetCurrentDirectory() + @"\Temporary\a.bmp");
+            barcodeBitmap2.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] image;
 
             try

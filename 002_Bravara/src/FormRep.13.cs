@@ -121,7 +121,7 @@ namespace Bravara
             // and is read back as bytes for the database. If that folder is missing, the save
             // throws before the try block is reached. If the read fails, the method returns
             // without showing anything.
-            img.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            img.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] qrCodeAsByteA;
 
 

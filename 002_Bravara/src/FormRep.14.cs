@@ -120,7 +120,7 @@ namespace Bravara
             // The bitmap goes through a file under the working directory's Temporary folder only
             // to get its bytes. The folder must exist. A Save failure is not caught here; a
             // failure to read the file back ends the method without showing the report.
-            newImage.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            newImage.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] byteBLOBData;
             try
             {

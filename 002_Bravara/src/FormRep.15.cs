@@ -133,7 +133,7 @@ namespace Bravara
                 // The Temporary folder under the current directory must already exist. Save sits
                 // outside the try, so a missing folder throws instead of returning. Every print
                 // overwrites the same a.bmp.
-                bitmap2.Save(System.IO.Directory.GetCurrentDirectory() + @"\Temporary\a.bmp");
+                bitmap2.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
                 byte[] loadData;
                 try
                 {

@@ -131,7 +131,7 @@ namespace Bravara
             Bitmap qrcode = new Bitmap(image);
             // The Temporary folder under the current directory must exist. Save runs outside the
             // try below, so a missing folder throws here rather than returning quietly.
-            qrcode.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            qrcode.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] file;
             try
             {

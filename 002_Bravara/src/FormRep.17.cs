@@ -111,7 +111,7 @@ namespace Bravara
 
                 // This save is outside the try, so a missing Temporary folder or a GDI+ failure
                 // propagates to the caller.
-                newBitmap.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+                newBitmap.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
                 byte[] kk = null;
                 try
                 {

@@ -110,7 +110,7 @@ namespace Bravara
                 // The image is written to a fixed file under the working directory and then read
                 // back as bytes. Two prints at once from the same directory would overwrite each
                 // other's file.
-                JPGimage.Save(System.IO.Directory.GetCurrentDirectory() + @"\Temporary\" + "a.bmp");
+                JPGimage.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
                 byte[] pic;
 

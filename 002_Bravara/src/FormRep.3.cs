@@ -105,7 +105,7 @@ namespace Bravara
                 // The image goes through a fixed file under the current directory, so the
                 // Temporary folder must exist there. If Save fails, the exception is not caught
                 // here; only the later read is guarded.
-                b.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+                b.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
                 byte[] a;
 

@@ -100,7 +100,7 @@ namespace Bravara
             // The QR image goes through a file under the working directory's Temporary folder and
             // is read back as bytes for the database. The folder must already exist, and every
             // call overwrites the same a.bmp.
-            drawBitmap.Save(System.IO.Directory.GetCurrentDirectory() + "\\Temporary\\" + "a.bmp");
+            drawBitmap.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
             byte[] image;
             try

@@ -278,7 +278,7 @@ namespace Bravara
             var im=new Bitmap(br);
             // The Temporary folder is resolved from the current working directory, not the
             // executable's folder. The same path is read back on the next step.
-            im.Save(System.IO.Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            im.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] imageData;
             try
             {

@@ -385,7 +385,7 @@ namespace Bravara
             img = new Bitmap(b.Encode(type, Shpardakt + alaki5, this.ForeColor, this.BackColor, intHeight, intWidth));
             // The image is written under a Temporary folder in the current working directory. That
             // folder must already exist for Save to succeed.
-            img.Save(System.IO.Directory.GetCurrentDirectory() + @"\Temporary\a.bmp");
+            img.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
             byte[] imgbyte;
             try

@@ -223,7 +223,7 @@ namespace Bravara
         // The Temporary folder is resolved against the current directory, not the executable's
         // folder. If the save or the read-back fails, the method returns before the report is
         // shown.
-        bmp.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+        bmp.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
 
 
         Byte[] moshona;// تبديله  همه چيز به  آرايه بايت  براي قرار دادن در پايگاه داده

@@ -236,7 +236,7 @@ namespace Bravara
             Bitmap image = new Bitmap(b.Encode(type, sh + Booom, this.ForeColor, this.BackColor, iw, ih));
             // The image makes a round trip through a file so its bytes can be stored as a
             // parameter. The Temporary folder must exist under the current directory.
-            image.Save(Directory.GetCurrentDirectory() + "\\Temporary\\a.bmp");
+            image.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
             byte[] a;
             try
             {

@@ -220,6 +220,11 @@ namespace Bravara
         public Frm_ER_Zamin_F1()
         {
             InitializeComponent();
+            // The grid's columns in the order Select() reads them: the land, its registration plate, the owner's name,
+            // last name and national code, ..., the address, ..., birth certificate number, father, person Id, household, person Id.
+            foreach (string column in new[] { "Id", "ShPelak", "Name", "LastName", "CodeMelli", "NoeZaminTag", "KarbariTag", "Sanad", "Chah",
+                "Address", "Shomal", "Jonub", "Sharg", "Gharb", "ShShenasname", "NamePedar", "IdFard", "CodeKhanevar", "IdKh" })
+                DgF1.RootTable.Columns.Add(column).DataMember = column;
            
 
 

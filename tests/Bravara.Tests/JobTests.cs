@@ -184,56 +184,63 @@ public partial class JobTests
 
 public partial class JobTests
 {
+    /// <summary>
+    /// Two lands of a resident through the land register (J4), once: the first with a well and a deed
+    /// shared with another resident, chosen in the person picker; the second with a six-dang deed.
+    /// </summary>
+    static void Lands(Frm_main1 main)
+    {
+        if (Sql("select * from Table_ER_Zamin where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        People(main);
+        Lookup(main, "buttonCommand17", "زراعی", "مسکونی");
+        Command(main, "buttonCommand24");
+        var form = Tab<Frm_ER_Zamin>(main);
+        TypeAndLeave(form, "TLastName", "کریمی");
+        TypeAndLeave(form, "TNoeZamin", "زراعی");
+        Type(form, "TMasahat", "500");
+        Field<CheckBox>(form, "Chchah").Checked = true;
+        Field<CheckBox>(form, "ChSanad").Checked = true;
+        InDialog(() => Click(form, "BChah"), chah =>
+        {
+            Type(chah, "TDateHafr", "1400/01/01");
+            Type(chah, "TOmg", "40");
+            Answering(DialogResult.Yes, () => Click(chah, "SaveButton"));
+        });
+        InDialog(() => Click(form, "BSanad"), sanad =>
+        {
+            Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 0;
+            Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 1;
+            Type(sanad, "TMizanMalekiat", "3");
+            Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+            InDialog(() => TypeAndLeave(sanad, "TLastName", "رضایی"), picker =>
+            {
+                var grid = Field<Janus.Windows.GridEX.GridEX>(picker, "Dg");
+                grid.Row = Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells[2].Value.ToString() == "زهرا");
+                Click(picker, "ToolStripButton1");
+            });
+            Type(sanad, "TMizanMalekiat", "3");
+            Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+        });
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        TypeAndLeave(form, "TLastName", "کریمی");
+        TypeAndLeave(form, "TNoeZamin", "مسکونی");
+        Type(form, "TMasahat", "200");
+        Field<CheckBox>(form, "ChSanad").Checked = true;
+        InDialog(() => Click(form, "BSanad"), sanad =>
+        {
+            Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 1;
+            Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 0;
+            Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
+        });
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+    }
+
     // J4: two lands of a resident; the first with a well and a deed shared with another resident,
     // chosen in the person picker.
     [Fact]
     public void LandsAreRegisteredWithTheirWellAndDeed()
     {
-        InMain(main =>
-        {
-            People(main);
-            Lookup(main, "buttonCommand17", "زراعی", "مسکونی");
-            Command(main, "buttonCommand24");
-            var form = Tab<Frm_ER_Zamin>(main);
-            TypeAndLeave(form, "TLastName", "کریمی");
-            TypeAndLeave(form, "TNoeZamin", "زراعی");
-            Type(form, "TMasahat", "500");
-            Field<CheckBox>(form, "Chchah").Checked = true;
-            Field<CheckBox>(form, "ChSanad").Checked = true;
-            InDialog(() => Click(form, "BChah"), chah =>
-            {
-                Type(chah, "TDateHafr", "1400/01/01");
-                Type(chah, "TOmg", "40");
-                Answering(DialogResult.Yes, () => Click(chah, "SaveButton"));
-            });
-            InDialog(() => Click(form, "BSanad"), sanad =>
-            {
-                Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 0;
-                Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 1;
-                Type(sanad, "TMizanMalekiat", "3");
-                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
-                InDialog(() => TypeAndLeave(sanad, "TLastName", "رضایی"), picker =>
-                {
-                    var grid = Field<Janus.Windows.GridEX.GridEX>(picker, "Dg");
-                    grid.Row = Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells[2].Value.ToString() == "زهرا");
-                    Click(picker, "ToolStripButton1");
-                });
-                Type(sanad, "TMizanMalekiat", "3");
-                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
-            });
-            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
-            TypeAndLeave(form, "TLastName", "کریمی");
-            TypeAndLeave(form, "TNoeZamin", "مسکونی");
-            Type(form, "TMasahat", "200");
-            Field<CheckBox>(form, "ChSanad").Checked = true;
-            InDialog(() => Click(form, "BSanad"), sanad =>
-            {
-                Field<ComboBox>(sanad, "CoNoesanad").SelectedIndex = 1;
-                Field<ComboBox>(sanad, "CoNoemalekiat").SelectedIndex = 0;
-                Answering(DialogResult.Yes, () => Click(sanad, "SaveButton"));
-            });
-            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
-        });
+        InMain(Lands);
         Assert.Equal(new[] { "1 1 500.00 2 1 True", "2 2 200.00 2 1 True" }, Rows("select Id, NoeZamin, Masahat, LastName, Name, Sanad from Table_ER_Zamin where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
         Assert.Equal(new[] { "1 1 1400/01/01 40" }, Rows("select Id, CodeZamin, DateHafr, Omg from Table_ER_Zamin_Chah where code_dy=@p0", RegisteredVillage.CodeDy));
         Assert.Equal(new[] { "1 1 2 1 3", "2 1 1 2 3", "0 2 2 1 6" }, Rows("select Id, CodeZamin, LastName, Name, MizanMalekiat from Table_ER_Zamin_Sanad where code_dy=@p0 order by CodeZamin, Id", RegisteredVillage.CodeDy));
@@ -700,5 +707,48 @@ public partial class JobTests
             using (var docx = new System.IO.Compression.ZipArchive(new MemoryStream((byte[])r["FileWord"])))
             using (var xml = new StreamReader(docx.GetEntry("word/document.xml").Open()))
                 Assert.Contains("گواهی مالکیت زمین", xml.ReadToEnd());
+    }
+}
+
+public partial class JobTests
+{
+    // J16: two building permits from the permits list, each owner picked from the land register
+    // (one land each); the list shows them, opens the second and prints its certificate.
+    [Fact]
+    public void BuildingPermitsAreIssuedForTheLandsOwner()
+    {
+        InMain(main =>
+        {
+            Lands(main);
+            Command(main, "buttonCommand49");
+            var list = Tab<Frm_parvaneA>(main);
+            foreach (var (number, land) in new[] { ("101", 0), ("102", 1) })
+                InDialog(() => Click(list, "NewButton"), permit =>
+                {
+                    Type(permit, "TNoeParvane", "احداث");
+                    Type(permit, "TShParvane", number);
+                    InDialog(() => Invoke(permit, "Owner_KeyDown", Field<Control>(permit, "NameMalek"), new KeyEventArgs(Keys.F1)), picker =>
+                    {
+                        Field<Janus.Windows.GridEX.GridEX>(picker, "DgF1").Row = land;
+                        Click(picker, "ToolStripButton1");
+                    });
+                    Answering(DialogResult.Yes, () => Click(permit, "SaveButton"));
+                });
+            var grid = Field<Janus.Windows.GridEX.GridEX>(list, "Dg");
+            Assert.Equal(2, grid.RowCount);
+            InDialog(() => DoubleClickRow(list, "Dg", 1), permit =>
+            {
+                Assert.Equal("102", Field<Control>(permit, "TShParvane").Text);
+                InDialog(() => Click(permit, "PrintButton"), report =>
+                {
+                    var viewer = Field<CrystalDecisions.Windows.Forms.CrystalReportViewer>(report, "crystalReportViewer1");
+                    var page = viewer.Controls.OfType<TabControl>().Single().TabPages.Cast<TabPage>().Single(p => p.Text == "H_Table_Parvane");
+                    var row = ((DataTable)page.Controls.OfType<DataGridView>().Single().DataSource).Rows.Cast<DataRow>().Single();
+                    Assert.Equal("102 حسن کریمی 0076543210", row["ShParvane"] + " " + row["nameMalek"] + " " + row["FamilMalek"] + " " + row["ShMeli"]);
+                });
+            });
+        });
+        Assert.Equal(new[] { "1 101 1 حسن کریمی", "2 102 2 حسن کریمی" },
+            Rows("select Id, ShParvane, ZaminId, nameMalek, FamilMalek from H_Table_Parvane where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 }
