@@ -24,6 +24,8 @@ namespace Bravara
             foreach (string column in new[] { "Id", "DateJs", "OnvanJs", "Mahal" })
                 Dg.RootTable.Columns.Add(column).DataMember = column;
             Dg.DoubleClick += Dg_DoubleClick;
+            // A tab's window stays for its next opening: closing the tab hides it.
+            FormClosing += (s, e) => { e.Cancel = true; Hide(); };
         }
 
         public void Reset()

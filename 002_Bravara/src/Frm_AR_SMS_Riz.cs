@@ -22,6 +22,8 @@ namespace Bravara
             Dg.Dock = DockStyle.Fill;
             Controls.Add(Dg);
             Controls.Add(LSum);
+            // A tab's window stays for its next opening: closing the tab hides it.
+            FormClosing += (s, e) => { e.Cancel = true; Hide(); };
         }
 
         public void Reset()

@@ -50,6 +50,8 @@ namespace Bravara
             Controls.Add(Dg);
             Controls.Add(panel);
             Controls.Add(ToolStrip1);
+            // A tab's window stays for its next opening: closing the tab hides it.
+            FormClosing += (s, e) => { e.Cancel = true; Hide(); };
             SaveButton.Click += (s, e) => Save();
             EditButton.Click += (s, e) => Edit();
             DeleteButton.Click += (s, e) => Delete();

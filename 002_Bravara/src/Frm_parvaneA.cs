@@ -26,6 +26,8 @@ namespace Bravara
             NewButton.Click += (s, e) => Open("");
             Controls.Add(Dg);
             Controls.Add(strip);
+            // A tab's window stays for its next opening: closing the tab hides it.
+            FormClosing += (s, e) => { e.Cancel = true; Hide(); };
         }
 
         public void Reset()

@@ -671,6 +671,27 @@ public partial class JobTests
 
 public partial class JobTests
 {
+    /// <summary>
+    /// Two residents' issuing forms of one kind (ribbon "فرم های صدور پروانه", J17), each written in
+    /// Word from its template and saved; gives the forms' window.
+    /// </summary>
+    static Frm_parvaneForm1 PermitPapers(Frm_main1 main, int kind)
+    {
+        Command(main, "buttonCommand59");
+        var form = Tab<Frm_parvaneForm1>(main);
+        Field<ComboBox>(form, "comboBox1").SelectedIndex = kind;
+        foreach (var (name, family, code) in new[] { ("علی", "رضایی", "0499370899"), ("حسن", "کریمی", "0076543210") })
+        {
+            Type(form, "TName", name);
+            Type(form, "TFamili", family);
+            Type(form, "TCodeMeli", code);
+            // Word opens the form's document, made from the template (no program here opens a .docx).
+            try { Click(form, "buttonX2"); } catch (System.ComponentModel.Win32Exception) { }
+            Answering(DialogResult.Yes, () => Click(form, "SaveToolStripButton"));
+        }
+        return form;
+    }
+
     // J17: two land-ownership certificates (issuing forms) written in Word from their template and
     // stored with the document; the second one's document is opened again and printed to PDF.
     [Fact]
@@ -679,18 +700,7 @@ public partial class JobTests
         string pdf = Path.Combine(Bin, "Temporary", "MatnName", "1", "a3aa2.pdf");
         InMain(main =>
         {
-            Command(main, "buttonCommand59");
-            var form = Tab<Frm_parvaneForm1>(main);
-            Field<ComboBox>(form, "comboBox1").SelectedIndex = 2;
-            foreach (var (name, family, code) in new[] { ("علی", "رضایی", "0499370899"), ("حسن", "کریمی", "0076543210") })
-            {
-                Type(form, "TName", name);
-                Type(form, "TFamili", family);
-                Type(form, "TCodeMeli", code);
-                // Word opens the form's document, made from the template (no program here opens a .docx).
-                try { Click(form, "buttonX2"); } catch (System.ComponentModel.Win32Exception) { }
-                Answering(DialogResult.Yes, () => Click(form, "SaveToolStripButton"));
-            }
+            var form = PermitPapers(main, 2);
             var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
             grid.Row = 1;
             foreach (int link in new[] { 4, 5 })
@@ -712,6 +722,31 @@ public partial class JobTests
 
 public partial class JobTests
 {
+    /// <summary>
+    /// Two building permits (J16), once, through the permits list (ribbon "پروانه ساختمانی"): each
+    /// for the owner of one of the two lands, picked from the land register; gives the list.
+    /// </summary>
+    static Frm_parvaneA Permits(Frm_main1 main)
+    {
+        Lands(main);
+        Command(main, "buttonCommand49");
+        var list = Tab<Frm_parvaneA>(main);
+        if (Sql("select * from H_Table_Parvane where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return list;
+        foreach (var (number, land) in new[] { ("101", 0), ("102", 1) })
+            InDialog(() => Click(list, "NewButton"), permit =>
+            {
+                Type(permit, "TNoeParvane", "احداث");
+                Type(permit, "TShParvane", number);
+                InDialog(() => Invoke(permit, "Owner_KeyDown", Field<Control>(permit, "NameMalek"), new KeyEventArgs(Keys.F1)), picker =>
+                {
+                    Field<Janus.Windows.GridEX.GridEX>(picker, "DgF1").Row = land;
+                    Click(picker, "ToolStripButton1");
+                });
+                Answering(DialogResult.Yes, () => Click(permit, "SaveButton"));
+            });
+        return list;
+    }
+
     // J16: two building permits from the permits list, each owner picked from the land register
     // (one land each); the list shows them, opens the second and prints its certificate.
     [Fact]
@@ -719,21 +754,7 @@ public partial class JobTests
     {
         InMain(main =>
         {
-            Lands(main);
-            Command(main, "buttonCommand49");
-            var list = Tab<Frm_parvaneA>(main);
-            foreach (var (number, land) in new[] { ("101", 0), ("102", 1) })
-                InDialog(() => Click(list, "NewButton"), permit =>
-                {
-                    Type(permit, "TNoeParvane", "احداث");
-                    Type(permit, "TShParvane", number);
-                    InDialog(() => Invoke(permit, "Owner_KeyDown", Field<Control>(permit, "NameMalek"), new KeyEventArgs(Keys.F1)), picker =>
-                    {
-                        Field<Janus.Windows.GridEX.GridEX>(picker, "DgF1").Row = land;
-                        Click(picker, "ToolStripButton1");
-                    });
-                    Answering(DialogResult.Yes, () => Click(permit, "SaveButton"));
-                });
+            var list = Permits(main);
             var grid = Field<Janus.Windows.GridEX.GridEX>(list, "Dg");
             Assert.Equal(2, grid.RowCount);
             InDialog(() => DoubleClickRow(list, "Dg", 1), permit =>
@@ -750,5 +771,29 @@ public partial class JobTests
         });
         Assert.Equal(new[] { "1 101 1 حسن کریمی", "2 102 2 حسن کریمی" },
             Rows("select Id, ShParvane, ZaminId, nameMalek, FamilMalek from H_Table_Parvane where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    // J18: the permit statistics count this year's permit requests and permits of the village; the
+    // steps report lists each person's issuing forms with the permit issued to him.
+    [Fact]
+    public void PermitReportsCountRequestsAndPermits()
+    {
+        InMain(main =>
+        {
+            if (Sql("select * from H_Table_ParvaneForm where NameForm=N'تقاضای صدور پروانه روستایی' and code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count == 0)
+                PermitPapers(main, 1);
+            Permits(main);
+            Command(main, "buttonCommand60");
+            var statistics = Tab<Frm_parvaneG1>(main);
+            Click(statistics, "toolStripButton2");
+            var village = ((DataTable)Field<Janus.Windows.GridEX.GridEX>(statistics, "Dg").DataSource).Rows.Cast<DataRow>().Single();
+            Assert.Equal("دهیاری آزمون 2 2", village["name_dy"] + " " + village["a1"] + " " + village["a2"]);
+            Command(main, "buttonCommand61");
+            var steps = (DataTable)Field<Janus.Windows.GridEX.GridEX>(Tab<Frm_parvane>(main), "Dg").DataSource;
+            Assert.Contains("0076543210 حسن کریمی تقاضای صدور پروانه روستایی 101", steps.Rows.Cast<DataRow>().Select(r => r["CodeMeli"] + " " + r["NameShakhs"] + " " + r["FamiliShakhs"] + " " + r["NameForm"] + " " + r["ShParvane"]));
+        });
     }
 }
