@@ -415,6 +415,9 @@ namespace Bravara
         {
             ClsFunction.ParvaneInInternet = Fensaro.set_narmafzar.SystemParvane;
             Classfrm.dRemoteDate = Fensaro.ClassGetDateServer.GetNetRemoteTOD(Fensaro.set_data.ServerName);
+            // The village and year pickers (calriro) take this year's fiscal year by calriro's server date,
+            // which only calriro's own main window sets as it opens.
+            calriro.modPublic.dRemoteDate = Classfrm.dRemoteDate;
             if (calriro.set_data.code != "110")
                 ribbonGroup18.Visible = false;
 
@@ -680,6 +683,8 @@ namespace Bravara
             calriro.set_narmafzar.NoeMali = 3;
             calriro.set_data.NoeBarname = "Dehyari";
             calriro.set_data.LodeSalmali();
+            // Under Mono a modal picker that hides itself (calriro's pickers do) leaves this window disabled.
+            Enabled = true;
             labelCommand2.Text = ClsFunction.Name_dy;
             labelCommand7.Text = ClsFunction.NameSalmali;
         }
@@ -704,6 +709,7 @@ namespace Bravara
             calriro.set_narmafzar.NoeMali = 3;
             calriro.set_data.NoeBarname = "Dehyari";
             calriro.set_data.Lode();
+            Enabled = true;
 
         }
 

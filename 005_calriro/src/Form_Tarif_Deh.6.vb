@@ -131,7 +131,7 @@ Partial Public Class Form_Tarif_Deh
 
 
 
-    Private Sub Form_Tarif_Deh_a_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Tarif_Deh_a_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         ' The settings button is shown only to user code "110". Nothing here makes it visible
         ' again once it is hidden.
         If set_data.code <> "110" Then Me.ToolStripButton1.Visible = False

@@ -8,8 +8,9 @@ using Xunit;
 using static Session;
 
 /// <summary>
-/// The company as calriro's village and year forms leave it: one registered village (Sabt) and its
-/// fiscal year for this Shamsi year, which Fensaro's village button opens Bravara on.
+/// The company as calriro's village and year forms leave it: one registered village (Sabt), which
+/// Fensaro's village button opens Bravara on, and a second village, each with its fiscal year for
+/// this Shamsi year.
 /// </summary>
 public class RegisteredVillage
 {
@@ -22,7 +23,9 @@ public class RegisteredVillage
         Sql("insert into astan (code_a,name_a) values ('01',N'آذربایجان شرقی'); insert into shahrastan (code_a,code_sh,name_sh) values ('01','01',N'تبریز');" +
             "insert into bakhsh (code_a,code_sh,code_b,name_b) values ('01','01','01',N'مرکزی'); insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('01','01','01','01',N'آجی چای');" +
             "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt,Groh) values ('01','01','01','01','01',N'دهیاری آزمون',1,'0');" +
-            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','01')",
+            "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt,Groh) values ('01','01','01','01','02',N'دهیاری دوم',0,'0');" +
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','01');" +
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','02')",
             year, year + "/01/01", year + "/12/29");
     }
 }
@@ -794,6 +797,29 @@ public partial class JobTests
             Command(main, "buttonCommand61");
             var steps = (DataTable)Field<Janus.Windows.GridEX.GridEX>(Tab<Frm_parvane>(main), "Dg").DataSource;
             Assert.Contains("0076543210 حسن کریمی تقاضای صدور پروانه روستایی 101", steps.Rows.Cast<DataRow>().Select(r => r["CodeMeli"] + " " + r["NameShakhs"] + " " + r["FamiliShakhs"] + " " + r["NameForm"] + " " + r["ShParvane"]));
+        });
+    }
+}
+
+public partial class JobTests
+{
+    // J1: the village button of the ribbon opens the village list; the village chosen there (with its
+    // fiscal year of this year) is the one the registers work on: the second village, then the first.
+    [Fact]
+    public void VillageIsChosenFromTheVillageList()
+    {
+        InMain(main =>
+        {
+            foreach (var (row, code, name) in new[] { (1, "01/01/01/01/02", "دهیاری دوم"), (0, RegisteredVillage.CodeDy, "دهیاری آزمون") })
+            {
+                InDialog(() => Command(main, "buttonCommand2"), villages =>
+                {
+                    var grid = Field<DataGridView>(villages, "DataGridView1");
+                    grid.CurrentCell = grid.Rows[row].Cells[1];
+                    Click(villages, "ToolStripButton11");
+                });
+                Assert.Equal(code + " " + name.Replace("ی", "ي") + " 1", ClsFunction.code_dy + " " + ClsFunction.Name_dy + " " + ClsFunction.IdSalmali);
+            }
         });
     }
 }

@@ -42,9 +42,14 @@ static class Session
     /// </summary>
     public static void SignIn(string user = "1") { SignInFensaro(user); }
 
+    static bool started;
+
     // Apart, so that Fensaro is loaded after the resolver is in place.
     static void SignInFensaro(string user)
     {
+        // Fensaro's start (My.MyApplication): the grids' binding under Mono (004_fensaro/src/GridBinding.vb).
+        if (!started) fensaro.GridBinding.Install();
+        started = true;
         Environment.CurrentDirectory = Bin;
         Fensaro.set_data.ServerName = "127.0.0.1";
         if (Fensaro.set_data.con_Sys.State != ConnectionState.Open)
