@@ -7029,13 +7029,17 @@ FROM dbo.[serch_hasab] AS b
      INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy
 GO
 
+-- An organisation's bank accounts (shobe: the bank code_b, the account number fax; the organisation's
+-- codes in code_a, code_sha, code_b1, code_da, code_dy) with their bank's name, as the readers name them.
 CREATE VIEW [dbo].[shobe_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_ba],
-       CAST(NULL AS nvarchar(200)) AS [name],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
-       CAST(NULL AS nvarchar(100)) AS [name_k]
+       b.[code_b1] AS [code_ba],
+       b.[fax] AS [name],
+       k.[name_b],
+       k.[name_b] + N' - ' + b.[fax] AS [name_k]
 FROM dbo.[shobe] AS b
+LEFT JOIN dbo.[bank] AS k ON k.[code_b] = b.[code_b] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sha]
+     AND k.[code_ba] = b.[code_b1] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]
 GO
 
 CREATE VIEW [dbo].[tafsili_hasab2_a] AS
