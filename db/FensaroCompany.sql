@@ -4885,12 +4885,12 @@ CREATE TABLE [dbo].[Table_AR_Am_Arse_Darsad_Zarib] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Am_Ayan] (
+    [id] int NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [DateSodur] nvarchar(10) NULL,
     [DateEjra] nvarchar(10) NULL,
     [DateEtebar] nvarchar(10) NULL,
-    [id] int NULL,
     [code_dy] nvarchar(50) NULL,
     [flag] bit NULL,
     [Khosusiat] int NULL

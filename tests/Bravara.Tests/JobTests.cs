@@ -473,13 +473,13 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>The fence levy's coefficient (B) for the village's group 0 and another group, through the coefficient lists (J9), once.</summary>
-    static void Coefficients(Frm_main1 main)
+    static Frm_AR_Am_Arse_Darsad1 Coefficients(Frm_main1 main)
     {
-        if (Sql("select * from Table_ER_Zarayeb where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
         Command(main, "buttonCommand53");
         var form = Tab<Frm_AR_Am_Arse_Darsad1>(main);
         var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
         DoubleClickRow(form, "Dg", Enumerable.Range(0, grid.RowCount).First(i => grid.GetRow(i).Cells[1].Value.ToString() == "حصار کشی"));
+        if (Sql("select * from Table_ER_Zarayeb where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return form;
         foreach (var (group, darsad) in new[] { (0, "500"), (1, "700") })
         {
             Field<ComboBox>(form, "Co2").SelectedIndex = group;
@@ -487,15 +487,46 @@ public partial class JobTests
             Type(form, "TAzMetrajh", "1400/01/01");
             Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
         }
+        return form;
     }
 
-    // J9: the fence levy's coefficients of two groups, entered in its list.
+    // J9: the fence levy's coefficients of two groups, entered in its list, the first copied to the
+    // second village; a table of building values, opened from its list, with the value of two
+    // building types.
     [Fact]
-    public void LevyCoefficientsAreEnteredForEachGroup()
+    public void LevyCoefficientsAndBuildingValuesAreEntered()
     {
-        InMain(Coefficients);
-        Assert.Equal(new[] { "0 0 500.00 1400/01/01", "0 1 700.00 1400/01/01" },
-            Rows("select l.Noe, z.NoeGroh, z.Darsad, z.DateAs from Table_ER_Zarayeb z join Table_ER_ZarayebList l on l.Id=z.IdZ where z.code_dy=@p0 order by z.NoeGroh", RegisteredVillage.CodeDy));
+        InMain(main =>
+        {
+            var coefficients = Coefficients(main);
+            Field<CheckBox>(coefficients, "ChSal").Checked = false;
+            Field<Janus.Windows.GridEX.GridEX>(coefficients, "DgDaftarche").Row = 0;
+            Invoke(coefficients, "DgDaftarche_MouseDown", null, null);
+            InDialog(() => Click(coefficients, "toolStripButton1"), villages =>
+            {
+                var grid = Field<Janus.Windows.GridEX.GridEX>(villages, "Dg");
+                grid.GetRow(Enumerable.Range(0, grid.RowCount).Single(i => grid.GetRow(i).Cells["code_dy"].Value.ToString().Trim() == "02")).Cells[0].Value = true;
+                Click(villages, "CopyButton");
+            });
+            Lookup(main, "buttonCommand3", "اسکلت بتنی", "اسکلت فلزی");
+            Command(main, "buttonCommand54");
+            var form = Tab<Frm_AR_Am_Ayan>(main);
+            Type(form, "TName", "ارزش ساختمان 1403");
+            Type(form, "TDateSodur", "1403/01/01");
+            Type(form, "TdateEjra", "1403/01/01");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            DoubleClickRow(form, "Dg", 0);
+            foreach (var (type, value) in new[] { ("اسکلت بتنی", "3000000"), ("اسکلت فلزی", "2500000") })
+            {
+                TypeAndLeave(form, "TIdSakhteman", type);
+                Type(form, "TMablagh", value);
+                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            }
+        });
+        foreach (var (village, coefficients) in new[] { (RegisteredVillage.CodeDy, new[] { "0 0 500.00 1400/01/01", "0 1 700.00 1400/01/01" }), ("01/01/01/01/02", new[] { "0 0 500.00 1400/01/01" }) })
+            Assert.Equal(coefficients, Rows("select l.Noe, z.NoeGroh, z.Darsad, z.DateAs from Table_ER_Zarayeb z join Table_ER_ZarayebList l on l.Id=z.IdZ where z.code_dy=@p0 order by z.NoeGroh", village));
+        Assert.Equal(new[] { "ارزش ساختمان 1403 اسکلت بتنی 3000000", "ارزش ساختمان 1403 اسکلت فلزی 2500000" },
+            Rows("select a.Name, t.Name, d.Mablagh from Table_AR_Am_Ayan_Daftarche d join Table_AR_Am_Ayan a on a.Id=d.CodeArzesh and a.code_dy=d.code_dy join Table_EP_Tarif t on t.Id=d.NoeSakhteman and t.code_dy=d.code_dy and t.FormName=N'نوع ساختمان' where d.code_dy=@p0 order by d.Id", RegisteredVillage.CodeDy));
     }
 }
 
