@@ -800,6 +800,7 @@ namespace Bravara
             this.TGharb.TabIndex = 21;
             this.TGharb.TypeAll = global::fensaro.TypeAll.String;
             this.TGharb.WatermarkBehavior = global::DevComponents.DotNetBar.eWatermarkBehavior.HideNonEmpty;
+            this.TGharb.KeyDown += new global::System.Windows.Forms.KeyEventHandler(this.TGharb_KeyDown);
             // 
             // TJonub
             // 
