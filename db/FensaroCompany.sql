@@ -48,7 +48,7 @@ CREATE TABLE [dbo].[amzakonadegan] (
     [code_dy] nvarchar(50) NULL,
     [AsKarbar] nvarchar(50) NULL,
     [AsEmza] nvarchar(50) NULL,
-    [amza] nvarchar(50) NULL
+    [amza] image NULL
 )
 GO
 
@@ -1231,7 +1231,25 @@ CREATE TABLE [dbo].[H_Table_Parvane] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL
+    [code_da] nvarchar(50) NULL,
+    [noeparvane] nvarchar(50) NULL,
+    [ShParvane] nvarchar(50) NULL,
+    [ZaminId] bigint NULL,
+    [nameMalek] nvarchar(50) NULL,
+    [FamilMalek] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand] nvarchar(50) NULL,
+    [ShShenasnameM] nvarchar(50) NULL,
+    [ShMeli] nvarchar(50) NULL,
+    [nameMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [FamilMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShShenasnameM2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShMeli2] nvarchar(50) NOT NULL DEFAULT (''),
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''/0.
+    [Ersal] bit NOT NULL DEFAULT ((0)), [ErsalKonande] int NOT NULL DEFAULT ((0)), [ErsalTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [Tayed] bit NOT NULL DEFAULT ((0)), [TayedKonande] int NOT NULL DEFAULT ((0)), [TayedTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [nameVakil2] nvarchar(50) NOT NULL DEFAULT (''), [ShVekalat2] nvarchar(50) NOT NULL DEFAULT (''),
+    [SadreAs2] nvarchar(50) NOT NULL DEFAULT (''), [noeMelkiyat2] nvarchar(50) NOT NULL DEFAULT (''), [FileNmae] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -1264,7 +1282,26 @@ CREATE TABLE [dbo].[H_Table_Parvane4] (
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
     [code_da] nvarchar(50) NULL,
-    [tttt107] nvarchar(500) NULL
+    [tttt107] nvarchar(500) NULL,
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''.
+    [TTTT1] nvarchar(50) NOT NULL DEFAULT (''), [TTTT2] nvarchar(50) NOT NULL DEFAULT (''), [TTTT3] nvarchar(50) NOT NULL DEFAULT (''), [TTTT4] nvarchar(50) NOT NULL DEFAULT (''), [TTTT5] nvarchar(50) NOT NULL DEFAULT (''), [TTTT6] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT7] nvarchar(50) NOT NULL DEFAULT (''), [TTTT8] nvarchar(50) NOT NULL DEFAULT (''), [TTTT9] nvarchar(50) NOT NULL DEFAULT (''), [TTTT10] nvarchar(50) NOT NULL DEFAULT (''), [TTTT11] nvarchar(50) NOT NULL DEFAULT (''), [TTTT12] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT13] nvarchar(50) NOT NULL DEFAULT (''), [TTTT14] nvarchar(50) NOT NULL DEFAULT (''), [TTTT15] nvarchar(50) NOT NULL DEFAULT (''), [TTTT16] nvarchar(50) NOT NULL DEFAULT (''), [TTTT17] nvarchar(50) NOT NULL DEFAULT (''), [TTTT18] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT19] nvarchar(50) NOT NULL DEFAULT (''), [TTTT20] nvarchar(50) NOT NULL DEFAULT (''), [TTTT21] nvarchar(50) NOT NULL DEFAULT (''), [TTTT22] nvarchar(50) NOT NULL DEFAULT (''), [TTTT23] nvarchar(50) NOT NULL DEFAULT (''), [TTTT24] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT25] nvarchar(50) NOT NULL DEFAULT (''), [TTTT26] nvarchar(50) NOT NULL DEFAULT (''), [TTTT27] nvarchar(50) NOT NULL DEFAULT (''), [TTTT28] nvarchar(50) NOT NULL DEFAULT (''), [TTTT29] nvarchar(50) NOT NULL DEFAULT (''), [TTTT30] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT31] nvarchar(50) NOT NULL DEFAULT (''), [TTTT32] nvarchar(50) NOT NULL DEFAULT (''), [TTTT33] nvarchar(50) NOT NULL DEFAULT (''), [TTTT34] nvarchar(50) NOT NULL DEFAULT (''), [TTTT35] nvarchar(50) NOT NULL DEFAULT (''), [TTTT36] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT37] nvarchar(50) NOT NULL DEFAULT (''), [TTTT38] nvarchar(50) NOT NULL DEFAULT (''), [TTTT39] nvarchar(50) NOT NULL DEFAULT (''), [TTTT40] nvarchar(50) NOT NULL DEFAULT (''), [TTTT41] nvarchar(50) NOT NULL DEFAULT (''), [TTTT42] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT43] nvarchar(50) NOT NULL DEFAULT (''), [TTTT44] nvarchar(50) NOT NULL DEFAULT (''), [TTTT45] nvarchar(50) NOT NULL DEFAULT (''), [TTTT46] nvarchar(50) NOT NULL DEFAULT (''), [TTTT47] nvarchar(50) NOT NULL DEFAULT (''), [TTTT48] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT49] nvarchar(50) NOT NULL DEFAULT (''), [TTTT50] nvarchar(50) NOT NULL DEFAULT (''), [TTTT51] nvarchar(50) NOT NULL DEFAULT (''), [TTTT52] nvarchar(50) NOT NULL DEFAULT (''), [TTTT53] nvarchar(50) NOT NULL DEFAULT (''), [TTTT54] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT55] nvarchar(50) NOT NULL DEFAULT (''), [TTTT56] nvarchar(50) NOT NULL DEFAULT (''), [TTTT57] nvarchar(50) NOT NULL DEFAULT (''), [TTTT58] nvarchar(50) NOT NULL DEFAULT (''), [TTTT59] nvarchar(50) NOT NULL DEFAULT (''), [TTTT60] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT61] nvarchar(50) NOT NULL DEFAULT (''), [TTTT62] nvarchar(50) NOT NULL DEFAULT (''), [TTTT63] nvarchar(50) NOT NULL DEFAULT (''), [TTTT64] nvarchar(50) NOT NULL DEFAULT (''), [TTTT65] nvarchar(50) NOT NULL DEFAULT (''), [TTTT66] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT67] nvarchar(50) NOT NULL DEFAULT (''), [TTTT68] nvarchar(50) NOT NULL DEFAULT (''), [TTTT69] nvarchar(50) NOT NULL DEFAULT (''), [TTTT70] nvarchar(50) NOT NULL DEFAULT (''), [TTTT71] nvarchar(50) NOT NULL DEFAULT (''), [TTTT72] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT73] nvarchar(50) NOT NULL DEFAULT (''), [TTTT74] nvarchar(50) NOT NULL DEFAULT (''), [TTTT75] nvarchar(50) NOT NULL DEFAULT (''), [TTTT76] nvarchar(50) NOT NULL DEFAULT (''), [TTTT77] nvarchar(50) NOT NULL DEFAULT (''), [TTTT78] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT79] nvarchar(50) NOT NULL DEFAULT (''), [TTTT80] nvarchar(50) NOT NULL DEFAULT (''), [TTTT81] nvarchar(50) NOT NULL DEFAULT (''), [TTTT82] nvarchar(50) NOT NULL DEFAULT (''), [TTTT83] nvarchar(50) NOT NULL DEFAULT (''), [TTTT84] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT85] nvarchar(50) NOT NULL DEFAULT (''), [TTTT86] nvarchar(50) NOT NULL DEFAULT (''), [TTTT87] nvarchar(50) NOT NULL DEFAULT (''), [TTTT88] nvarchar(50) NOT NULL DEFAULT (''), [TTTT89] nvarchar(50) NOT NULL DEFAULT (''), [TTTT90] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT91] nvarchar(50) NOT NULL DEFAULT (''), [TTTT92] nvarchar(50) NOT NULL DEFAULT (''), [TTTT93] nvarchar(50) NOT NULL DEFAULT (''), [TTTT94] nvarchar(50) NOT NULL DEFAULT (''), [TTTT95] nvarchar(50) NOT NULL DEFAULT (''), [TTTT96] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT97] nvarchar(50) NOT NULL DEFAULT (''), [TTTT98] nvarchar(50) NOT NULL DEFAULT (''), [TTTT99] nvarchar(50) NOT NULL DEFAULT (''), [TTTT100] nvarchar(50) NOT NULL DEFAULT (''), [TTTT101] nvarchar(50) NOT NULL DEFAULT (''), [TTTT102] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT103] nvarchar(50) NOT NULL DEFAULT (''), [TTTT104] nvarchar(50) NOT NULL DEFAULT (''), [TTTT105] nvarchar(50) NOT NULL DEFAULT (''), [TTTT106] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -4822,12 +4859,12 @@ CREATE TABLE [dbo].[Table_AR_Am_Arse_Darsad_Zarib] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Am_Ayan] (
+    [id] int NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [DateSodur] nvarchar(10) NULL,
     [DateEjra] nvarchar(10) NULL,
     [DateEtebar] nvarchar(10) NULL,
-    [id] int NULL,
     [code_dy] nvarchar(50) NULL,
     [flag] bit NULL,
     [Khosusiat] int NULL
@@ -4846,7 +4883,7 @@ CREATE TABLE [dbo].[Table_AR_Am_Ayan_Daftarche] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Avaledore] (
-    [name] nvarchar(200) NULL,
+    [name] int NULL,
     [LastName] int NULL,
     [Avarez] smallint NULL,
     [code_dy] nvarchar(50) NULL,
@@ -4865,6 +4902,8 @@ CREATE TABLE [dbo].[Table_AR_Avaledore] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Blok] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [Shomal] nvarchar(50) NULL,
@@ -4872,8 +4911,6 @@ CREATE TABLE [dbo].[Table_AR_Blok] (
     [Sharg] nvarchar(50) NULL,
     [Gharb] nvarchar(50) NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
     [flag] bit NULL
 )
 GO
@@ -4918,30 +4955,30 @@ CREATE TABLE [dbo].[Table_AR_M_Avarez_nahvemohasebe] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [IdSalMali] int NULL,
+    [IdAvarez] numeric(18, 0) NULL,
     [DateMohasebe] nvarchar(10) NULL,
+    [Mohlat] nvarchar(50) NULL,
     [AzDate] nvarchar(10) NULL,
     [TaDate] nvarchar(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL,
-    [IdAvarez] numeric(18, 0) NULL,
-    [flag] bit NULL,
-    [Mohlat] nvarchar(50) NULL,
     [Message] nvarchar(50) NULL,
-    [IdSalMali] int NULL
+    [flag] bit NULL
 )
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
-    [MablaghAvarez] numeric(18, 0) NULL,
-    [Moavaghe] nvarchar(50) NULL,
-    [Takhfif] numeric(15, 2) NULL,
-    [BedehiGabli] numeric(18, 0) NULL,
-    [TalabGabli] numeric(18, 0) NULL,
+    [MablaghAvarez] numeric(18, 0) NULL DEFAULT ((0)),
+    [Moavaghe] nvarchar(50) NULL DEFAULT ((0)),
+    [Takhfif] numeric(15, 2) NULL DEFAULT ((0)),
+    [BedehiGabli] numeric(18, 0) NULL DEFAULT ((0)),
+    [TalabGabli] numeric(18, 0) NULL DEFAULT ((0)),
     [IdAfrad] int NULL,
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
+    [Id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,
@@ -4957,13 +4994,13 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Gheyrefaal] int NULL,
     [id] int NULL,
     [code_dy] nvarchar(50) NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [flag] bit NULL
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [CodeBoluk] nvarchar(50) NULL
 )
 GO
 
@@ -4981,6 +5018,13 @@ CREATE TABLE [dbo].[Table_Avarez_FormName] (
 )
 GO
 
+-- The forms whose factors a levy formula takes (Frm_AR_M_Avarez_Formol lists them; ClassCreatData adds
+-- form 8 and the factors of forms 3, 5 and 8): land value (P) and the property's fence length (L) and
+-- building area (M).
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (3, N'ارزش معاملاتی اراضی')
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (5, N'مشخصات ملک')
+GO
+
 CREATE TABLE [dbo].[Table_EP_Tarif] (
     [id] int NULL,
     [FormName] nvarchar(200) NULL,
@@ -4988,16 +5032,68 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [flag] bit NULL,
-    [Gheyrefaal] int NULL
+    [Gheyrefaal] bit NULL
 )
+GO
+
+-- Bravara's coefficient tables and their view, which ClassCreatData ALTERs (code_dy, NoeAvarez, the
+-- view's last shape) before its own CREATE runs, so they stand here before it: Table_ER_ZarayebList as
+-- its CREATE (the upgrade adds Active, then seeds the levy kinds by position), the others as the upgrade
+-- leaves them, with the Flag the coefficient form locks rows by.
+CREATE TABLE [dbo].[Table_ER_ZarayebList] (
+    [Id] smallint NOT NULL PRIMARY KEY,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zarayeb] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [NoeGroh] smallint NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [DateAs] nchar(10) NULL,
+    [DateTa] nchar(10) NULL,
+    [Shath] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [Flag] bit NULL DEFAULT ((0)),
+    PRIMARY KEY ([IdZ], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListElhagBeRosta] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrashAs] decimal(18, 2) NULL, [TMetrashTa] decimal(18, 2) NULL, [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListGathderakht] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMOhitBAs] decimal(6, 0) NULL, [TMOhitBTa] numeric(6, 0) NULL, [TMabAsle] decimal(15, 0) NULL, [TMabJarime] numeric(15, 0) NULL, [TSharhGderakht] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListhafari] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMabMetr] decimal(12, 0) NULL, [TSharhhafari] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListMashagel] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListTafkikarse] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrazAs] decimal(6, 0) NULL, [TMetrazTa] numeric(6, 0) NULL, [TDarsadTafkikarse] numeric(3, 2) NULL, [TSharhTafkikarse] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE VIEW [dbo].[Table_ER_ZarayebShow] AS SELECT dbo.Table_ER_Zarayeb.IdZ, dbo.Table_ER_Zarayeb.Id, dbo.Table_ER_ZarayebList.Noe, dbo.Table_ER_Zarayeb.NoeGroh, dbo.Table_ER_Zarayeb.Darsad,
+    dbo.Table_ER_Zarayeb.DateAs, dbo.Table_ER_Zarayeb.DateTa, dbo.Table_ER_Zarayeb.NoeAvarez, dbo.Table_ER_Zarayeb.code_dy
+FROM dbo.Table_ER_ZarayebList INNER JOIN dbo.Table_ER_Zarayeb ON dbo.Table_ER_ZarayebList.Id = dbo.Table_ER_Zarayeb.IdZ
 GO
 
 -- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
 -- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
 -- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
--- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_Zarayeb, Table_ER_ZarayebList and
--- Table_ER_ZaribTadilSayer are left to ClassCreatData: it seeds them with INSERT ... SELECT by position,
--- which holds only for the columns its CREATE gives them.
+-- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_ZaribTadilSayer is left to
+-- ClassCreatData: it seeds it with INSERT ... SELECT by position, which holds only for the columns its
+-- CREATE gives it.
 CREATE TABLE [dbo].[H_Table_ParvaneForm] (
     [code_dy] nvarchar(50) NOT NULL,
     [NameForm] nvarchar(200) NOT NULL,
@@ -5091,7 +5187,7 @@ CREATE TABLE [dbo].[Table_ER_Adavat] (
     [noe] smallint NULL,
     [flag] bit NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [shomare] int NULL,
+    [shomare] nvarchar(50) NULL,
     [DateSakht] nvarchar(10) NULL,
     [name] nvarchar(200) NULL,
     [Sukht] nvarchar(50) NULL,
@@ -5108,7 +5204,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Kh] (
     [LastNameMalek] nvarchar(200) NULL,
     [flag] bit NULL,
     [NoeZamin] nvarchar(50) NULL,
-    [NoeSakhteman] bigint NULL
+    [NoeSakhteman] bigint NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -5122,7 +5219,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Om] (
     [MasahatAyanZ] nvarchar(50) NULL,
     [parvaneDarad] int NULL,
     [flag] bit NULL,
-    [NoeZamin] nvarchar(50) NULL
+    [NoeZamin] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -5159,9 +5257,9 @@ CREATE TABLE [dbo].[Table_ER_Khanevar_Afrad] (
     [LastName] nvarchar(200) NULL,
     [NameMadar] nvarchar(200) NULL,
     [VaziatTahol] nvarchar(50) NULL,
-    [Fot] int NULL,
+    [Fot] bit NULL,
     [DateFot] nvarchar(10) NULL,
-    [Sarparast] int NULL,
+    [Sarparast] bit NULL,
     [NameKol] nvarchar(200) NULL,
     [flag] bit NULL DEFAULT ((0))
 )
@@ -6907,13 +7005,17 @@ FROM dbo.[serch_hasab] AS b
      INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy
 GO
 
+-- An organisation's bank accounts (shobe: the bank code_b, the account number fax; the organisation's
+-- codes in code_a, code_sha, code_b1, code_da, code_dy) with their bank's name, as the readers name them.
 CREATE VIEW [dbo].[shobe_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_ba],
-       CAST(NULL AS nvarchar(200)) AS [name],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
-       CAST(NULL AS nvarchar(100)) AS [name_k]
+       b.[code_b1] AS [code_ba],
+       b.[fax] AS [name],
+       k.[name_b],
+       k.[name_b] + N' - ' + b.[fax] AS [name_k]
 FROM dbo.[shobe] AS b
+LEFT JOIN dbo.[bank] AS k ON k.[code_b] = b.[code_b] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sha]
+     AND k.[code_ba] = b.[code_b1] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]
 GO
 
 CREATE VIEW [dbo].[tafsili_hasab2_a] AS
