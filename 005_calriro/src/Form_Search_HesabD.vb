@@ -15,7 +15,9 @@ Public Class Form_Search_HesabD
 
     Private Sub db_show()
         Dim CellStyle_101_0_ As DataGridViewCellStyle
-        If Form_entakhab_hasab_daramadFish.Visible = True Then
+        If Form_Ep_Taviz_Cod_V2.Visible = True Then
+            dt = TavizList()
+        ElseIf Form_entakhab_hasab_daramadFish.Visible = True Then
             dt = objDbfunctions.FunQry(" SELECT        serch_hasab_vabaste.code_g, serch_hasab_vabaste.name_g, serch_hasab_vabaste.code_hk, serch_hasab_vabaste.name_k, serch_hasab_vabaste.code_hm, " & _
                        "  serch_hasab_vabaste.name_m, serch_hasab_vabaste.code_ht, serch_hasab_vabaste.name_t, serch_hasab_vabaste.code_h_t2, serch_hasab_vabaste.name_t2, " & _
                        "  serch_hasab_vabaste.code_groh, serch_hasab_vabaste.name_groh, serch_hasab_vabaste.code_zirgroh, serch_hasab_vabaste.name_zirgroh, FishDaramad.id,  " & _
