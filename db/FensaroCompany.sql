@@ -110,25 +110,6 @@ CREATE TABLE [dbo].[boje_a] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_kol] (
-    [sum_mande] numeric(18, 0) NULL,
-    [code_t2] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [salmali] int NULL,
-    [code_h] char(20) NULL,
-    [fahal] int NULL,
-    [mab_m] numeric(18, 0) NULL
-)
-GO
-
 CREATE TABLE [dbo].[Budget_Omrani_Amaliat] (
     [salmali] int NULL,
     [code_sh] char(10) NULL,
@@ -300,7 +281,9 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
     [mab_motamem] numeric(18, 0) NULL,
     [tadad_motamem_p] numeric(10, 0) NULL,
     [mab_motamem_p] numeric(18, 0) NULL,
-    [DateSabt] nvarchar(10) NULL
+    [DateSabt] nvarchar(10) NULL,
+    [Mab1] numeric(18, 0) NOT NULL DEFAULT ((0)),
+    [Mab2] numeric(18, 0) NOT NULL DEFAULT ((0))
 )
 GO
 
@@ -6343,6 +6326,17 @@ FROM dbo.tafsili_hasab2 AS t2
      LEFT OUTER JOIN dbo.moein_hasab AS m ON m.salmali = t2.salmali AND m.code_g = t2.code_g AND m.code_k = t2.code_k AND m.code_m = t2.code_m AND m.code_a = t2.code_a AND m.code_sh = t2.code_sh AND m.code_b = t2.code_b AND m.code_da = t2.code_da AND m.code_dy = t2.code_dy
      LEFT OUTER JOIN dbo.tafsili_hasab AS t ON t.salmali = t2.salmali AND t.code_g = t2.code_g AND t.code_k = t2.code_k AND t.code_m = t2.code_m
         AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
+GO
+
+-- The year's budget lines (boje) as the budget forms and reports read them: the amount after
+-- amendments (sum_mande = approved + increases - decreases) and the account's name at its level.
+CREATE VIEW [dbo].[boje_kol] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.mab_m, b.mab_af, b.mab_ka, b.code_h, b.sabt_b, b.fahal,
+       b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.sabt_m, ISNULL(b.code_t2, 0) AS code_t2,
+       CAST(ISNULL(b.mab_m, 0) + ISNULL(b.mab_af, 0) - ISNULL(b.mab_ka, 0) AS numeric(18, 0)) AS sum_mande,
+       (SELECT TOP (1) s.name_h FROM dbo.serch_hasab AS s WHERE s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+           AND s.code_t = b.code_t AND s.code_t2 = ISNULL(b.code_t2, 0) AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy) AS name_t2
+FROM dbo.boje AS b
 GO
 
 -- Revenue and expense budget amounts per account with the account names, one shape for both

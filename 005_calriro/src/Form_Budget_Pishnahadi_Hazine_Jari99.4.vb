@@ -172,7 +172,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
 
         ComboBoxEx1.SelectedIndex = 0
 
-        sabt_form = True
+        sabt_form = False
         SaveToolStripButton.Enabled = True
         ToolStripButton1.Enabled = False
         ToolStripButton3.Enabled = True

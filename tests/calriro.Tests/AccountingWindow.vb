@@ -83,7 +83,7 @@ Module AccountingWindow
                                     Try
                                         steps(nextStep - 1)(f)
                                     Catch ex As Exception
-                                        seen.Add("step failed: " & ex.ToString())
+                                        seen.Add("step failed on " & f.Name & ": " & ex.ToString())
                                     End Try
                                     If f.Visible Then f.Close()
                                 Else
@@ -101,7 +101,7 @@ Module AccountingWindow
             timers.ForEach(Sub(t) t.Stop())
         End Try
         Assert.True(nextStep = steps.Length, "windows reached " & nextStep & " of " & steps.Length & ": " & String.Join(" / ", seen))
-        Assert.DoesNotContain(seen, Function(m) m.StartsWith("step failed"))
+        Assert.False(seen.Any(Function(m) m.StartsWith("step failed")), String.Join(" / ", seen))
         Return seen
     End Function
 
@@ -135,6 +135,14 @@ Module AccountingWindow
         Return CType(r.DataBoundItem, DataRowView)(column).ToString().Trim()
     End Function
 
+    ''' <summary>Types into the grid's current cell, as a user does, and leaves the cell.</summary>
+    Sub Typing(g As DataGridView, text As String)
+        Assert.True(g.BeginEdit(True), "the cell is read-only")
+        g.EditingControl.Text = text
+        g.NotifyCurrentCellDirty(True)
+        g.EndEdit()
+    End Sub
+
     ''' <summary>Types into a box of a form.</summary>
     Sub Type(f As Form, name As String, text As String)
         CType(Member(f, name), Control).Text = text
@@ -151,6 +159,28 @@ Module AccountingWindow
     Function Rows(grid As DataGridView) As List(Of String())
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) If(c.Value, "").ToString().Trim()).ToArray()).ToList()
     End Function
+
+    ''' <summary>
+    ''' An account of the user's chart in year y, with the levels above it: group g, general k,
+    ''' ledger m, detail t, detail 2 t2 (a zero ends the code); name is the account's own name.
+    ''' </summary>
+    Sub Account(y As Integer, name As String, ParamArray code() As Integer)
+        Dim tables = {"goroh_hasab", "kol_hasab", "moein_hasab", "tafsili_hasab", "tafsili_hasab2"}
+        Dim cols = {"code_g", "code_k", "code_m", "code_t", "code_t2"}
+        Dim names = {"name_g", "name_k", "name_m", "name_t", "name_t2"}
+        Dim h As String = ""
+        For i As Integer = 0 To code.Length - 1
+            h &= If(i = 0, code(i).ToString(), If(i = 1, code(i).ToString("00"), code(i).ToString("000")))
+            Dim keys = Enumerable.Range(0, i + 1).Select(Function(j) cols(j)).ToArray()
+            Dim args As New List(Of Object) From {"@y", y, "@n", If(i = code.Length - 1, name, "سطح " & i), "@h", h}
+            For j As Integer = 0 To i
+                args.AddRange({"@" & cols(j), code(j)})
+            Next
+            Dim where As String = String.Join(" and ", keys.Select(Function(c) c & "=@" & c))
+            Exec("delete from " & tables(i) & " where salmali=@y and code_dy='0' and " & where, args:=args.ToArray())
+            Exec("insert into " & tables(i) & " (salmali," & String.Join(",", keys) & "," & names(i) & ",code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@" & String.Join(",@", keys) & ",@n,@h,'0','0','0','0','0')", args:=args.ToArray())
+        Next
+    End Sub
 
     Class MainWindow
         Implements IDisposable

@@ -2,6 +2,10 @@ Imports calriro
 
 ' Account-code maintenance (امکانات > تعویض کد حسابها, Form_Ep_Taviz_Cod_V2).
 Public Class CodeMaintenanceTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
 
     ' The first tab turns a ledger account into a dependent of another account: the ledger's
     ' voucher lines move to the target account under a new sub-group named after the ledger.
@@ -9,8 +13,8 @@ Public Class CodeMaintenanceTests
     Public Sub LedgerAccountBecomesADependentOfAnother()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            Chart(y, 1, 1, 1, "صندوق")
-            Chart(y, 1, 1, 2, "تنخواه")
+            Account(y, "صندوق", 1, 1, 1)
+            Account(y, "تنخواه", 1, 1, 2)
             Exec("delete from groh_vabaste where salmali=@y and code_dy='0'; delete from zirgroh_vabaste where salmali=@y and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_dy='0'", args:={"@y", y})
             Exec("insert into groh_vabaste (salmali,code_m,name_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,N'تنخواه داران','0','0','0','0','0')", args:={"@y", y})
             Exec("delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
@@ -36,8 +40,8 @@ Public Class CodeMaintenanceTests
     Public Sub AccountsChosenInTheSearchAreSwappedInVouchers()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            Chart(y, 1, 1, 1, "صندوق")
-            Chart(y, 1, 1, 2, "تنخواه")
+            Account(y, "صندوق", 1, 1, 1)
+            Account(y, "تنخواه", 1, 1, 2)
             Exec("delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
             Exec("insert into sanad2 (salmali,code_s,r,code_g,code_k,code_m,code_t,code_t2,code_goroh,code_zirgoroh,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,1,1,1,2,0,0,0,0,500,0,'0','0','0','0','0')", args:={"@y", y})
             Dim pick = Function(m As Integer) CType(Sub(s As Form)
@@ -52,13 +56,5 @@ Public Class CodeMaintenanceTests
                 End Sub, pick(2), pick(1))
             Assert.True(1 = CInt(Query("select code_m from sanad2 where salmali=@y and code_s=1 and code_dy='0'", args:={"@y", y}).Rows(0)(0)), String.Join(" / ", seen))
         End Using
-    End Sub
-
-    Sub Chart(y As Integer, g As Integer, k As Integer, m As Integer, name As String)
-        Exec("delete from kol_hasab where salmali=@y and code_g=@g and code_k=@k and code_dy='0'; delete from moein_hasab where salmali=@y and code_g=@g and code_k=@k and code_m=@m and code_dy='0'", args:={"@y", y, "@g", g, "@k", k, "@m", m})
-        Exec("delete from goroh_hasab where salmali=@y and code_g=@g and code_dy='0'", args:={"@y", y, "@g", g})
-        Exec("insert into goroh_hasab (salmali,code_g,name_g,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,N'دارایی ها','0','0','0','0','0')", args:={"@y", y, "@g", g})
-        Exec("insert into kol_hasab (salmali,code_g,code_k,name_k,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,@k,N'کل',@h,'0','0','0','0','0')", args:={"@y", y, "@g", g, "@k", k, "@h", g & k.ToString("00")})
-        Exec("insert into moein_hasab (salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,@k,@m,@n,@h,'0','0','0','0','0')", args:={"@y", y, "@g", g, "@k", k, "@m", m, "@n", name, "@h", g & k.ToString("00") & m.ToString("000")})
     End Sub
 End Class

@@ -1,0 +1,81 @@
+Imports calriro
+
+' The budget (بودجه نویسی and ثبت بودجه items of the accounting window).
+Public Class BudgetTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+
+    Private Shared Sub ClearBudget(y As Integer)
+        Exec("delete from budje_date where salmali=@y and code_dy='0'; delete from budje_pishnahadi_hazinejari where salmali=@y and code_dy='0'; delete from boje where salmali=@y and code_dy='0'", args:={"@y", y})
+    End Sub
+
+    ' "ثبت بودجه پیشنهادی" registers the year's proposed budget; the approved budget's
+    ' registration then opens instead of saying the proposal is not registered.
+    <Fact>
+    Public Sub ApprovalOpensOnceTheProposedBudgetIsRegistered()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            ClearBudget(y)
+            Dim seen = Click(w.Item("ثبتبوجهپیشنهادیToolStripMenuItem"), Sub(f) Press(f, "ButtonSabt"))
+            Dim row = Query("select sabt_pishnahadi,flag_sabt,date_pishnahadi from budje_date where salmali=@y and code_dy='0'", args:={"@y", y})
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"1", "1", set_data.date_roze}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            Dim title As String = ""
+            seen = Click(w.Item("Mosavabekolli"), Sub(f) title = f.Text)
+            Assert.Equal("ثبت بودجه مصوب", title)
+            Assert.DoesNotContain(seen, Function(m) m.Contains("ثبت نشده"))
+        End Using
+    End Sub
+
+    ' A proposed current expense of a budget not yet registered is typed into its line and kept.
+    <Fact>
+    Public Sub ProposedCurrentExpenseIsTypedIntoItsLine()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        set_narmafzar.NoeMali = 1
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                ClearBudget(y)
+                Account(y, "حقوق کارکنان", 8, 1, 1, 1, 1)
+                Dim seen = Click(w.Item("JariPishnahadi"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_t2") = "1" AndAlso Bound(x, "code_g") = "8")
+                        g.CurrentCell = r.Cells(7)
+                        Typing(g, "1200000")
+                    End Sub)
+                Dim line = Query("select mab_pishnadi from budje_pishnahadi_hazinejari where salmali=@y and code_g=8 and code_t2=1 and code_dy='0'", args:={"@y", y})
+                Assert.True(line.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal(1200000D, CDec(line.Rows(0)(0)))
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
+
+    ' The simple budget lists the year's budget lines (boje) of the chosen part; an amount typed
+    ' into a line is kept, and Save registers the budget.
+    <Fact>
+    Public Sub SimpleBudgetLineIsTypedAndRegistered()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            ClearBudget(y)
+            Account(y, "عوارض ساختمانی", 7, 1, 1, 1)
+            Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,1,1,0,0,0,0,'701001001','0','0','0','0','0')", args:={"@y", y})
+            Dim seen = Click(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
+                Sub(f)
+                    Dim combo = Ctl(Of Control)(f, "ComboBoxEx1")
+                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    Assert.Equal("عوارض ساختمانی", g.Rows(0).Cells(1).Value.ToString().Trim())
+                    g.CurrentCell = g.Rows(0).Cells(2)
+                    Typing(g, "5000000")
+                    Press(f, "SaveToolStripButton")
+                End Sub)
+            Dim line = Query("select mab_m,sabt_b from boje where salmali=@y and code_g=7 and code_dy='0'", args:={"@y", y})
+            Assert.True("5000000/1" = line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString(), line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString() & String.Join(" / ", seen))
+        End Using
+    End Sub
+End Class
