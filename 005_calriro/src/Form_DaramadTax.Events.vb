@@ -24,8 +24,15 @@ Partial Public Class Form_DaramadTax
         End If
     End Sub
 
-    ''' <summary>Place of receipt: Up goes back to the date, Enter/Down on to the buyer (TextBoxX4).</summary>
+    ''' <summary>
+    ''' Place of receipt: F1 picks it (Form_entakhab_hasab_asli_vabaste, as on Form_sorataglam2), Up goes
+    ''' back to the date, Enter/Down on to the buyer (TextBoxX4).
+    ''' </summary>
     Private Sub TIdBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TIdBank.KeyDown
+        If e.KeyCode = Keys.F1 Then
+            Form_entakhab_hasab_asli_vabaste.noe = 1
+            Form_entakhab_hasab_asli_vabaste.ShowDialog()
+        End If
         If e.KeyCode = Keys.Up Then TextBox2.Focus()
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBoxX4.Focus()
     End Sub
@@ -46,4 +53,45 @@ Partial Public Class Form_DaramadTax
         Form_zamayemS1.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' New (F2), and the form as it opens: a blank sheet dated today, as Form_sorataglam2.ne; the sheet
+    ''' gets its number with its first line (Enter in the description).
+    ''' </summary>
+    Private Sub ne()
+        id = 0
+        For Each c As Control In New Control() {TextBox1, TextBox3, TIdBank, TNameBank, TextBoxX3, TextBoxX4, ShGarardad, t4, TextboxX_fensaro1, TextboxX_fensaro2, TextboxX_fensaro3, TextboxX_fensaro4, TextboxX_fensaro5, TextboxX_fensaro6}
+            c.Text = ""
+        Next
+        TextBox2.Text = date_roze
+        t4.Tag = ""
+        ComboBox19.SelectedIndex = -1
+        ComboBox1.SelectedIndex = -1
+        DataGridView1.DataSource = Nothing
+        g1 = 0 : k1 = 0 : m1 = 0 : t1 = 0 : t2 = 0
+        gv = 0 : zv = 0 : mv1 = 0 : mv2 = 0 : mv3 = 0
+        RSanad = 0
+        For Each c As Control In New Control() {TextBox2, TIdBank, TextBoxX4, ComboBox19, ComboBox1, TextBox3}
+            c.Enabled = True
+        Next
+        ActiveControl = TextBox2
+    End Sub
+
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
+        ne()
+    End Sub
+
+    Private Sub Form_DaramadTax_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ne()
+    End Sub
+
+    ''' <summary>The toolbar's keys, as on Form_soratvazyat: F2 new, F4 save, F5 delete, F6 print, F8 return.</summary>
+    Private Sub Form_DaramadTax_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F2 : ne()
+            Case Keys.F4 : sabt()
+            Case Keys.F5 : del()
+            Case Keys.F6 : print()
+            Case Keys.F8 : b_sabt()
+        End Select
+    End Sub
 End Class

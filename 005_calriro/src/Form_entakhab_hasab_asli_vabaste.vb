@@ -325,6 +325,23 @@ Public Class Form_entakhab_hasab_asli_vabaste
                 Form_soratvazyat.code_goroh = Trim(DataGridView3.CurrentRow.Cells(4).Value.ToString)
                 Form_soratvazyat.code_zirgoroh = Trim(DataGridView3.CurrentRow.Cells(2).Value.ToString)
             End If
+            ' The place of receipt of the procurement and taxpayer sheets (their TIdBank F1), as above.
+            If Form_sorataglam2.Visible And noe = 1 Then
+                Form_sorataglam2.TIdBank.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+                Form_sorataglam2.TNameBank.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                Form_sorataglam2.g1 = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString) : Form_sorataglam2.k1 = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
+                Form_sorataglam2.m1 = Val(DataGridView3.CurrentRow.Cells(10).Value.ToString) : Form_sorataglam2.t1 = Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)
+                Form_sorataglam2.t2 = Val(DataGridView3.CurrentRow.Cells(6).Value.ToString) : Form_sorataglam2.gv = Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)
+                Form_sorataglam2.zv = Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)
+            End If
+            If Form_DaramadTax.Visible And noe = 1 Then
+                Form_DaramadTax.TIdBank.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+                Form_DaramadTax.TNameBank.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                Form_DaramadTax.g1 = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString) : Form_DaramadTax.k1 = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
+                Form_DaramadTax.m1 = Val(DataGridView3.CurrentRow.Cells(10).Value.ToString) : Form_DaramadTax.t1 = Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)
+                Form_DaramadTax.t2 = Val(DataGridView3.CurrentRow.Cells(6).Value.ToString) : Form_DaramadTax.gv = Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)
+                Form_DaramadTax.zv = Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)
+            End If
             ' With noe 2 the codes go into cells 2 and 8 to 14 of the caller's current grid row.
             ' They must be in place before enter_moshkhat and sabt2 run.
             If Form_soratvazyat.Visible And noe = 2 Then
