@@ -1291,32 +1291,6 @@ CREATE TABLE [dbo].[H_Table_Parvane7] (
 )
 GO
 
-CREATE TABLE [dbo].[hasab_kol] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [salmali] int NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [code] numeric(18, 0) NULL,
-    [noe_vabaste] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [name_g] nvarchar(200) NULL
-)
-GO
-
 CREATE TABLE [dbo].[kol_hasab] (
     [salmali] int NULL,
     [code_g] int NULL,
@@ -4125,7 +4099,7 @@ CREATE TABLE [dbo].[samat] (
     [formatDarkhastKharid] int NULL DEFAULT ((0)),
     [copysharhkoliSoratrize] bit NULL DEFAULT ((0)),
     [NoeTayedChek] int NULL DEFAULT ((0)),
-    [NMVariz] nvarchar(50) NULL,
+    [NMVariz] nvarchar(50) NULL DEFAULT ((0)),
     [SabtSanadN] int NULL DEFAULT ((0)),
     [copyradifchek] bit NULL DEFAULT ((0)),
     [AdamSabtSanadBaKhali] int NULL DEFAULT ((0)),
@@ -6337,6 +6311,19 @@ SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.mab_m, b.mab_af, b.m
        (SELECT TOP (1) s.name_h FROM dbo.serch_hasab AS s WHERE s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
            AND s.code_t = b.code_t AND s.code_t2 = ISNULL(b.code_t2, 0) AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy) AS name_t2
 FROM dbo.boje AS b
+GO
+
+-- Every account of the chart at each level (the voucher lines' code lookup, the account pickers):
+-- its own code and name, its general and subsidiary accounts and group as serch_hasab gives them,
+-- and whether it takes related accounts (noe_vabaste). name, id and code are the warehouse's
+-- account columns (its own database) and stay empty here.
+CREATE VIEW [dbo].[hasab_kol] AS
+SELECT s.code_g, s.code_k, s.code_m, s.code_t, s.code_h, s.name_h, s.salmali, s.code_t2, s.code_a, s.code_sh, s.code_b, s.code_da, s.code_dy,
+       CAST(NULL AS nvarchar(200)) AS name, CAST(NULL AS int) AS id, CAST(NULL AS numeric(18, 0)) AS code,
+       (SELECT TOP (1) c.noe_vabaste FROM dbo.code_hasab AS c WHERE c.salmali = s.salmali AND c.code_g = s.code_g AND c.code_k = s.code_k AND c.code_m = s.code_m
+           AND c.code_t = s.code_t AND c.code_t2 = s.code_t2 AND c.code_a = s.code_a AND c.code_sh = s.code_sh AND c.code_b = s.code_b AND c.code_da = s.code_da AND c.code_dy = s.code_dy) AS noe_vabaste,
+       s.code_hm, s.name_m, s.code_hk, s.name_k, s.name_g
+FROM dbo.serch_hasab AS s
 GO
 
 -- Revenue and expense budget amounts per account with the account names, one shape for both

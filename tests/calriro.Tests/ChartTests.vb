@@ -1,0 +1,89 @@
+Imports calriro
+
+' The chart of accounts and the related (floating) accounts, from the accounting window.
+Public Class ChartTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+    ' "تعریف سرفصل حساب ها" opens on the year's account groups and closes again.
+    <Fact>
+    Public Sub ChartOpensOnTheGroupsAndCloses()
+        Dim main = MainWindow()
+        Dim shown As Form = Nothing
+        Try
+            Exec("delete from goroh_hasab where salmali=@y and code_dy='0'", args:={"@y", Year})
+            Exec("insert into goroh_hasab (salmali,code_g,name_g,noe_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,N'دارایی ها',N'دائم','0','0','0','0','0')", args:={"@y", Year})
+            Dim groups As New List(Of String)
+            Working(Item(main, "تعریفسرفصلهایحسابداریToolStripMenuItem"), "Form_tarif_hasab",
+                    Sub(f)
+                        shown = f
+                        groups.AddRange(Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & ":" & Trim(r.Cells(1).Value & ""))))
+                    End Sub)
+            Assert.Equal({"1:دارایی ها"}, groups)
+            Assert.False(shown.Visible)
+        Finally
+            Leave(main)
+        End Try
+    End Sub
+    ' With cost centres turned on in the settings, "تعریف مراکز هزینه" opens the related accounts
+    ' on the year's groups; double clicking a group and typing a sub-group saves it under that
+    ' group in the organisation's years.
+    <Fact>
+    Public Sub RelatedSubGroupIsSavedUnderItsGroup()
+        Dim main = CostCentresOn()
+        Try
+            Exec("delete from groh_vabaste where code_m=71 and code_dy='0'; delete from zirgroh_vabaste where code_groh=71 and code_dy='0'")
+            Exec("insert into groh_vabaste (salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,71,N'پیمانکاران','',0,'0','0','0','0','0')", args:={"@y", Year})
+            Dim groups As New List(Of String)
+            Dim seen = Working(Item(main, "تعریفمراکزهزینهToolStripMenuItem"), "Form_tarif_hasab_Vabaste",
+                               Sub(f)
+                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   groups.AddRange(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & ":" & Trim(r.Cells(1).Value & ""))))
+                                   Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(0).Value & "") = 71)
+                                   grid.CurrentCell = row.Cells(0)
+                                   Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row.Index))
+                                   Ctl(Of Control)(f, "TextBox1").Text = "3"
+                                   Ctl(Of Control)(f, "TextBox2").Text = "پیمانکار آزمون"
+                                   Click(Item(f, "SaveToolStripButton"))
+                               End Sub)
+            Assert.Contains("71:پیمانکاران", groups)
+            Dim saved = Query("select salmali,name_m from zirgroh_vabaste where code_groh=71 and code_m=3 and code_dy='0'")
+            Assert.True(saved.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({CStr(Year), "پیمانکار آزمون"}, saved.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        Finally
+            Leave(main)
+        End Try
+    End Sub
+    ' The list's choice "غیر فعال" (c1) shows the inactive groups only, "فعال" the others.
+    <Fact>
+    Public Sub InactiveRelatedGroupsAreListedApart()
+        Dim main = CostCentresOn()
+        Try
+            Exec("delete from groh_vabaste where code_m in (72,73) and code_dy='0'")
+            For Each g In {({72, 0}), ({73, 1})}
+                Exec("insert into groh_vabaste (salmali,code_m,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,@m,N'گروه',N'',@g,'0','0','0','0','0')", args:={"@y", Year, "@m", g(0), "@g", g(1)})
+            Next
+            Dim shown As New List(Of String)
+            Working(Item(main, "تعریفمراکزهزینهToolStripMenuItem"), "Form_tarif_hasab_Vabaste",
+                    Sub(f)
+                        For Each choice In {1, 0}
+                            Ctl(Of ComboBox)(f, "c1").SelectedIndex = choice
+                            shown.Add(String.Join(",", Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) Val(r.Cells(0).Value & "")).Where(Function(c) c = 72 Or c = 73)))
+                        Next
+                    End Sub)
+            Assert.Equal({"73", "72"}, shown)
+        Finally
+            Exec("delete from groh_vabaste where code_m in (72,73) and code_dy='0'")
+            Leave(main)
+        End Try
+    End Sub
+
+    ' The accounting window after cost centres (related accounts) are turned on in its settings.
+    Private Function CostCentresOn() As Form_Main_mali_a1
+        Dim main = MainWindow()
+        Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1", Sub(f) If Not Ctl(Of CheckBox)(f, "c1").Checked Then Raise(Ctl(Of Control)(f, "c1"), "OnClick", EventArgs.Empty))
+        Leave(main)
+        Return MainWindow()
+    End Function
+End Class
