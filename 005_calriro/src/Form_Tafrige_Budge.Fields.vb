@@ -1,4 +1,4 @@
 Partial Class Form_Tafrige_Budge
     ' Values the form's code keeps between its routines (filter bounds, chosen codes, flags).
-    Public code As String = ""
+    Public code As Integer
 End Class

@@ -12,13 +12,13 @@ Module AccountingWindow
     Public Const ThisYear As Integer = 9100
 
     ''' <summary>Opens the window on a year of this Shamsi year; Using it closes both again.</summary>
-    Function Open() As MainWindow
+    Function Open() As Opened
         SignedIn.Connect()
         Return OpenWindow()
     End Function
 
     ' Kept apart so that the Fensaro types load only after SignedIn has put its resolver in place.
-    Private Function OpenWindow() As MainWindow
+    Private Function OpenWindow() As Opened
         Dim y As Integer = New PersianCalendar().GetYear(Date.Now)
         Exec("delete from sal_mali where code=@c and code_dy='0'", args:={"@c", ThisYear})
         Exec("insert into sal_mali (code,name,shoro,payan,TabileArgamBeMelion,code_a,code_sh,code_b,code_da,code_dy) values (@c,N'سال آزمایش',@s,@p,2,'0','0','0','0','0')",
@@ -28,16 +28,16 @@ Module AccountingWindow
         f.Tag = Fensaro.set_data.con.ConnectionString
         AnsweringYes(Sub() Showing(f))
         Assert.Equal(ThisYear, CInt(set_data.id_salmali))
-        Return New MainWindow(f)
+        Return New Opened(f)
     End Function
 
     ''' <summary>Clicks the item (a menu item's or side-bar item's Click) and drives the dialogs it opens.</summary>
-    Function Click(item As Object, ParamArray steps As Action(Of Form)()) As List(Of String)
-        Return Driving(Sub() item.GetType().GetMethod(If(TypeOf item Is ToolStripItem, "PerformClick", "RaiseClick")).Invoke(item, Nothing), steps)
+    Function ClickThrough(item As Object, ParamArray steps As Action(Of Form)()) As List(Of String)
+        Return Through(Sub() item.GetType().GetMethod(If(TypeOf item Is ToolStripItem, "PerformClick", "RaiseClick")).Invoke(item, Nothing), steps)
     End Function
 
     ''' <summary>Runs the job; each modal window it opens, message boxes aside, gets the next step and is closed after it.</summary>
-    Function Driving(job As Action, ParamArray steps As Action(Of Form)()) As List(Of String)
+    Function Through(job As Action, ParamArray steps As Action(Of Form)()) As List(Of String)
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
         Dim shown As New HashSet(Of Form)
@@ -143,8 +143,17 @@ Module AccountingWindow
         g.EndEdit()
     End Sub
 
+    ' The account picker (Form_entakhab_hasab_asli): the account's row is chosen with its button.
+    Sub Picking(p As Form, code_h As String)
+        Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = code_h)
+        Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(0, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+        grid.CurrentCell = row.Cells(0)
+        Press(p, "ToolStripButton1")
+    End Sub
+
     ''' <summary>Types into a box of a form.</summary>
-    Sub Type(f As Form, name As String, text As String)
+    Sub TypeIn(f As Form, name As String, text As String)
         CType(Member(f, name), Control).Text = text
     End Sub
 
@@ -182,7 +191,7 @@ Module AccountingWindow
         Next
     End Sub
 
-    Class MainWindow
+    Class Opened
         Implements IDisposable
         Public ReadOnly Form As Form_Main_mali_a1
         Sub New(f As Form_Main_mali_a1)
@@ -196,6 +205,8 @@ Module AccountingWindow
             Form.Dispose()
             set_data.id_salmali = SignedIn.Year
             set_data.salmali = SignedIn.Sal
+            ' The voucher a job booked (set_data.code_s), which the next voucher window would open.
+            set_data.code_s = 0
             Exec("delete from sal_mali where code=@c and code_dy='0'", args:={"@c", ThisYear})
         End Sub
     End Class

@@ -18,12 +18,12 @@ Public Class BudgetTests
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
             ClearBudget(y)
-            Dim seen = Click(w.Item("ثبتبوجهپیشنهادیToolStripMenuItem"), Sub(f) Press(f, "ButtonSabt"))
+            Dim seen = ClickThrough(w.Item("ثبتبوجهپیشنهادیToolStripMenuItem"), Sub(f) Press(f, "ButtonSabt"))
             Dim row = Query("select sabt_pishnahadi,flag_sabt,date_pishnahadi from budje_date where salmali=@y and code_dy='0'", args:={"@y", y})
             Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
             Assert.Equal({"1", "1", set_data.date_roze}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
             Dim title As String = ""
-            seen = Click(w.Item("Mosavabekolli"), Sub(f) title = f.Text)
+            seen = ClickThrough(w.Item("Mosavabekolli"), Sub(f) title = f.Text)
             Assert.Equal("ثبت بودجه مصوب", title)
             Assert.DoesNotContain(seen, Function(m) m.Contains("ثبت نشده"))
         End Using
@@ -39,7 +39,7 @@ Public Class BudgetTests
                 Dim y As Integer = set_data.id_salmali
                 ClearBudget(y)
                 Account(y, "حقوق کارکنان", 8, 1, 1, 1, 1)
-                Dim seen = Click(w.Item("JariPishnahadi"),
+                Dim seen = ClickThrough(w.Item("JariPishnahadi"),
                     Sub(f)
                         Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                         Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_t2") = "1" AndAlso Bound(x, "code_g") = "8")
@@ -64,7 +64,7 @@ Public Class BudgetTests
             ClearBudget(y)
             Account(y, "عوارض ساختمانی", 7, 1, 1, 1)
             Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,1,1,0,0,0,0,'701001001','0','0','0','0','0')", args:={"@y", y})
-            Dim seen = Click(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
+            Dim seen = ClickThrough(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
                 Sub(f)
                     Dim combo = Ctl(Of Control)(f, "ComboBoxEx1")
                     combo.Text = CType(Member(f, "ComboItem1"), Object).Text

@@ -6,6 +6,37 @@ Public Class TreasuryTests
         SignedIn.Connect()
     End Sub
 
+    ' A fund request (درخواست وجه) is made from its date and description (Enter in each box); its
+    ' line's account is picked with F1 and its amount typed; Save books it in a new voucher.
+    <Fact>
+    Public Sub FundRequestIsSaved()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from darkhast1 where salmali=@y and code_dy='0'; delete from darkhast2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "درخواست وجه تنخواه", 6, 8, 1)
+            Dim seen = ClickThrough(w.Item("درخواستوجهToolStripMenuItem"),
+                Sub(f)
+                    TypeIn(f, "t2", set_data.date_roze)
+                    Key(Ctl(Of Control)(f, "t2"), Keys.Enter)
+                    TypeIn(f, "t3", "خرید لوازم")
+                    Key(Ctl(Of Control)(f, "t3"), Keys.Enter)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    g.CurrentCell = g.Rows(0).Cells(1)
+                    g.CurrentCell.Selected = True
+                    Key(g, Keys.F1)
+                    g.CurrentCell = g.Rows(0).Cells(6)
+                    Typing(g, "750000")
+                    Press(f, "SaveToolStripButton")
+                End Sub,
+                Sub(p) Picking(p, "608001"),
+                Sub(v) Press(v, "NewToolStripButton"))
+            Dim line = Query("select d.sharh, l.code_g, l.code_k, l.mab, d.sanad from darkhast1 d join darkhast2 l on l.salmali=d.salmali and l.code_d=d.code_d and l.code_dy=d.code_dy where d.salmali=@y and d.code_dy='0'", args:={"@y", y})
+            Assert.True(line.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"خرید لوازم", "6", "8", "750000"}, line.Rows(0).ItemArray.Take(4).Select(Function(v) v.ToString().Trim()).ToArray())
+            Assert.Equal(1, Query("select * from sanad2 where salmali=@y and code_s=@s and code_g=6 and code_k=8 and code_dy='0'", args:={"@y", y, "@s", Val(line.Rows(0)("sanad").ToString())}).Rows.Count)
+        End Using
+    End Sub
+
     ' The taxpayer terminal's sheet (ثبت درآمد پایانه مودیان): a new sheet with its place of receipt
     ' picked by F1 and its description is written when Enter is pressed in the description.
     <Fact>
@@ -14,13 +45,13 @@ Public Class TreasuryTests
             Dim y As Integer = set_data.id_salmali
             Exec("delete from DaramadTax1 where salmali=@y and code_dy='0'; delete from DaramadTax2 where salmali=@y and code_dy='0'", args:={"@y", y})
             Account(y, "بانک ملی", 1, 1, 3)
-            Dim seen = Click(w.Item("ثبتدرآمدپایانهمودیانToolStripMenuItem1"),
+            Dim seen = ClickThrough(w.Item("ثبتدرآمدپایانهمودیانToolStripMenuItem1"),
                 Sub(f)
                     Press(f, "NewToolStripButton")
                     Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
                     Ctl(Of ComboBox)(f, "ComboBox19").SelectedIndex = 1
                     Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 0
-                    Type(f, "TextBox3", "فروش آب")
+                    TypeIn(f, "TextBox3", "فروش آب")
                     Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
                 End Sub,
                 Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"))
@@ -37,11 +68,11 @@ Public Class TreasuryTests
             Dim y As Integer = set_data.id_salmali
             Exec("delete from SoratAglam1 where salmali=@y and code_dy='0'; delete from SoratAglam2 where salmali=@y and code_dy='0'", args:={"@y", y})
             Account(y, "بانک ملت", 1, 1, 4)
-            Dim seen = Click(w.Item("ToolStripMenuItem2"),
+            Dim seen = ClickThrough(w.Item("ToolStripMenuItem2"),
                 Sub(f)
                     Press(f, "NewToolStripButton")
                     Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
-                    Type(f, "TextBox3", "خرید لوازم التحریر")
+                    TypeIn(f, "TextBox3", "خرید لوازم التحریر")
                     Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
                 End Sub,
                 Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "4"))
