@@ -9,7 +9,8 @@ Public Class PlaceholderFormTests
 
 
     ' "تعریف دسته چک": a cheque book of a bank account chosen with F1 is saved with one unused
-    ' cheque per number.
+    ' cheque per number; the cheque-book review ("دفتر چک") then lists them once the account and
+    ' the book are picked with F1.
     <Fact>
     Public Sub ChequeBookIsDefinedWithItsLeaves()
         ' The organisation keeps cheque books (its setting, samat.h_ch).
@@ -32,6 +33,38 @@ Public Class PlaceholderFormTests
             Assert.True(book.Rows.Count = 1, String.Join(" / ", seen))
             Assert.Equal({"100201", "100203", "3", "1"}, book.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
             Assert.Equal({"100201", "100202", "100203"}, Query("select sh_chek from moror_dasta_chek where salmali=@y and code_d=7 and vazeat='0' and code_dy='0' order by r", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray())
+            Dim listed As String() = Nothing
+            seen = ClickThrough(w.Item("ButtonItem47"),
+                Sub(f)
+                    Key(Ctl(Of Control)(f, "TextBox1"), Keys.F1)
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.F1)
+                    listed = Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(2)).ToArray()
+                End Sub,
+                Sub(p) Picking(p, "111002001"),
+                Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code_dasta") = "7"))
+            Assert.True(listed IsNot Nothing AndAlso listed.SequenceEqual({"100201", "100202", "100203"}), String.Join(",", If(listed, {})) & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
+    ' "تعریف بانکها": a bank is added, and an account of it, picked with F1, is the one the levy
+    ' bills name (shobe.En, as Bravara reads it).
+    <Fact>
+    Public Sub BankAccountIsDefinedForTheBills()
+        Using w = AccountingWindow.Open()
+            Exec("delete from bank where code_dy='0'; delete from shobe where code_dy='0'")
+            Dim seen = ClickThrough(w.Item("تعریفبانکهاToolStripMenuItem"),
+                Sub(f)
+                    TypeIn(f, "te1", "بانک کشاورزی")
+                    Press(f, "ButtonX1")
+                    Key(Ctl(Of Control)(f, "te2"), Keys.F1)
+                    TypeIn(f, "te3", "0101234567")
+                    Ctl(Of CheckBox)(f, "ch1").Checked = True
+                    Press(f, "ButtonX2")
+                End Sub,
+                Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) r.Cells(1).Value.ToString().Trim() = "بانک کشاورزی"))
+            Dim bill = Query("SELECT bank.name_b, shobe.fax FROM bank INNER JOIN shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE shobe.code_dy='0' and shobe.En = 1")
+            Assert.True(bill.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"بانک کشاورزی", "0101234567"}, bill.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
         End Using
     End Sub
 End Class
