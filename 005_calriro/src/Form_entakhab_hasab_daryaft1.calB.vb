@@ -1,4 +1,6 @@
 Partial Class Form_entakhab_hasab_daryaft1
+    ' The picker's own list (its grid's source), not set_data.dtab, the user's rights row.
+    Dim dtab As New DataTable
     ' from Form_entakhab_hasab_asli_vabaste.vb (twin form)
     Private Sub db_goroh_show()
 

@@ -187,7 +187,9 @@ Module AccountingWindow
             Next
             Dim where As String = String.Join(" and ", keys.Select(Function(c) c & "=@" & c))
             Exec("delete from " & tables(i) & " where salmali=@y and code_dy='0' and " & where, args:=args.ToArray())
-            Exec("insert into " & tables(i) & " (salmali," & String.Join(",", keys) & "," & names(i) & ",code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@" & String.Join(",@", keys) & ",@n,@h,'0','0','0','0','0')", args:=args.ToArray())
+            ' A ledger or detail account the chart makes is active (g_fahal 0).
+            Dim active As String = If(i >= 2, ",g_fahal", "")
+            Exec("insert into " & tables(i) & " (salmali," & String.Join(",", keys) & "," & names(i) & ",code_h" & active & ",code_a,code_sh,code_b,code_da,code_dy) values (@y,@" & String.Join(",@", keys) & ",@n,@h" & If(i >= 2, ",'0'", "") & ",'0','0','0','0','0')", args:=args.ToArray())
         Next
     End Sub
 

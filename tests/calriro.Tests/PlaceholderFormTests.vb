@@ -67,4 +67,43 @@ Public Class PlaceholderFormTests
             Assert.Equal({"بانک کشاورزی", "0101234567"}, bill.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
         End Using
     End Sub
+
+    ' The chart of accounts' "مشخصات بانک" of a new bank account under the bank ledger: the account
+    ' number, holder, IBAN, kind and slip format typed there are saved with the account.
+    <Fact>
+    Public Sub BankAccountDetailsAreSavedWithTheAccount()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Account(y, "بانک ها", 1, 11, 2)
+            Exec("delete from tafsili_hasab where salmali=@y and code_g=1 and code_k=11 and code_m=2 and code_t=5 and code_dy='0'; delete from moshakhasat_bank where salmali=@y and code_dy='0'", args:={"@y", y})
+            Dim open = Sub(f As Form, grid As String, code As Integer)
+                           Dim g = Ctl(Of DataGridView)(f, grid)
+                           Dim row = g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Val(r.Cells(0).Value & "") = code)
+                           If row Is Nothing Then Throw New Exception(grid & ": " & String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "")))
+                           g.CurrentCell = row.Cells(0)
+                           Raise(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row.Index))
+                       End Sub
+            Dim seen = ClickThrough(w.Item("تعریفسرفصلهایحسابداریToolStripMenuItem"),
+                Sub(f)
+                    open(f, "DataGridView1", 1)
+                    open(f, "DataGridView2", 11)
+                    open(f, "DataGridView3", 2)
+                    TypeIn(f, "TextBoxX1", "5")
+                    TypeIn(f, "TextBoxX2", "بانک سپه")
+                    Press(f, "ButtonX2")
+                    Press(f, "SaveToolStripButton")
+                End Sub,
+                Sub(b)
+                    TypeIn(b, "t7", "4455667788")
+                    TypeIn(b, "t8", "دهیاری آزمون")
+                    TypeIn(b, "TShSheba", "IR120000000004455667788")
+                    Ctl(Of ComboBox)(b, "c1").SelectedIndex = 1
+                    Ctl(Of ComboBox)(b, "c2").SelectedIndex = 2
+                    Press(b, "ButtonOk")
+                End Sub)
+            Dim bank = Query("select shomare_hesab,name_hesab,ShSheba,noe_hasab,format_chap_chek from moshakhasat_bank where salmali=@y and code_g=1 and code_k=11 and code_m=2 and code_t=5", args:={"@y", y})
+            Assert.True(bank.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"4455667788", "دهیاری آزمون", "IR120000000004455667788", "1", "2"}, bank.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        End Using
+    End Sub
 End Class
