@@ -106,4 +106,61 @@ Public Class PlaceholderFormTests
             Assert.Equal({"4455667788", "دهیاری آزمون", "IR120000000004455667788", "1", "2"}, bank.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
         End Using
     End Sub
+
+    ' "تعریف شرح های ثابت": a narration typed is kept under the next number.
+    <Fact>
+    Public Sub StandardNarrationIsKept()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sharh where salmali=@y and code_dy='0'", args:={"@y", y})
+            Dim seen = ClickThrough(w.Item("تعریفشرحهایثابتToolStripMenuItem"),
+                Sub(f)
+                    TypeIn(f, "TextBox2", "بابت خرید لوازم اداری")
+                    Press(f, "ButtonSabt")
+                End Sub)
+            Dim row = Query("select code_sh,sharh from sharh where salmali=@y and code_dy='0'", args:={"@y", y})
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"1", "بابت خرید لوازم اداری"}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        End Using
+    End Sub
+
+    ' The user-activity report's F1 (Form_karbar) picks the signed-in user into its user boxes.
+    <Fact>
+    Public Sub UserIsPickedForTheActivityReport()
+        Using w = AccountingWindow.Open()
+            Dim picked As String = ""
+            ClickThrough(w.Item("ButtonItem39"),
+                Sub(f)
+                    Key(Ctl(Of Control)(f, "TextBox1"), Keys.F1)
+                    picked = Ctl(Of Control)(f, "TextBox1").Text & ":" & Ctl(Of Control)(f, "TextBox2").Text
+                End Sub,
+                Sub(k) Choose(Ctl(Of DataGridView)(k, "DataGridView1"), Function(r) Bound(r, "code") = "1"))
+            Assert.Equal("1:test", picked)
+        End Using
+    End Sub
+
+    ' "کنترل اسناد" lists the year's vouchers; ticking a voucher's review and approval marks keeps them.
+    <Fact>
+    Public Sub VoucherIsMarkedReviewedAndApproved()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,barasi,tayid,code_a,code_sh,code_b,code_da,code_dy) values (@y,12,@d,N'سند آزمون',1,0,0,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+            Dim listed As String = ""
+            ClickThrough(w.Item("ButtonItem3"),
+                Sub(f)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    listed = String.Join("|", Rows(g)(0).Take(4))
+                    For Each c In {4, 5}
+                        g.CurrentCell = g.Rows(0).Cells(c)
+                        g.BeginEdit(False)
+                        CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                        g.NotifyCurrentCellDirty(True)
+                        g.EndEdit()
+                    Next
+                End Sub)
+            Assert.Equal("12|" & set_data.date_roze & "|سند آزمون|موقت", listed)
+            Assert.Equal({"1", "1"}, Query("select barasi,tayid from sanad1 where salmali=@y and code_s=12 and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+        End Using
+    End Sub
 End Class
