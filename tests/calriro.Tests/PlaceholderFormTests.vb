@@ -13,8 +13,9 @@ Public Class PlaceholderFormTests
     ' the book are picked with F1.
     <Fact>
     Public Sub ChequeBookIsDefinedWithItsLeaves()
-        ' The organisation keeps cheque books (its setting, samat.h_ch).
-        Exec("delete from samat where code_dy='0'; insert into samat (h_ch,code_a,code_sh,code_b,code_da,code_dy) values ('1','0','0','0','0','0')")
+        ' The organisation keeps cheque books (its setting, samat.h_ch; the settings form writes
+        ' the other checks too, which the voucher window reads as true or false).
+        Exec("delete from samat where code_dy='0'; insert into samat (h_ch,kotrol_sh_chek,kotrol_sh_fish,NMVariz,code_a,code_sh,code_b,code_da,code_dy) values (1,0,0,0,'0','0','0','0','0')")
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
             Exec("delete from dasta_chek where salmali=@y and code_dy='0'; delete from moror_dasta_chek where salmali=@y and code_dy='0'", args:={"@y", y})
