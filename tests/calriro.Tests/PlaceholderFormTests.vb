@@ -164,4 +164,30 @@ Public Class PlaceholderFormTests
             Assert.Equal({"1", "1"}, Query("select barasi,tayid from sanad1 where salmali=@y and code_s=12 and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
         End Using
     End Sub
+
+    ' "درج سند خالی": two blank vouchers after voucher 1 move vouchers 2 and 3, with their lines, to 4 and 5.
+    <Fact>
+    Public Sub BlankVouchersAreInsertedAfterAVoucher()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            For Each s In {1, 2, 3}
+                Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})
+                Exec("insert into sanad2 (salmali,code_s,r,code_g,code_k,code_m,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,1,1,1,1,@s,0,'0','0','0','0','0')", args:={"@y", y, "@s", s})
+            Next
+            Dim listed As Integer = 0
+            Dim seen = ClickThrough(w.Item("ButtonItem15"),
+                Sub(f)
+                    listed = Ctl(Of DataGridView)(f, "DataGridView1").Rows.Count
+                    TypeIn(f, "TextBox1", "1")
+                    TypeIn(f, "TextBox2", "2")
+                    Press(f, "ButtonX1")
+                End Sub)
+            Assert.Equal(3, listed)
+            Dim numbers = Function(t As String) Query("select code_s from " & t & " where salmali=@y and code_dy='0' order by code_s", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+            Assert.True(numbers("sanad1").SequenceEqual({1, 4, 5}), String.Join(" / ", seen))
+            Assert.Equal({1, 4, 5}, numbers("sanad2"))
+            Assert.Equal(3D, CDec(Query("select mab_bad from sanad2 where salmali=@y and code_s=5 and code_dy='0'", args:={"@y", y}).Rows(0)(0)))
+        End Using
+    End Sub
 End Class

@@ -1,0 +1,71 @@
+Imports calriro
+
+' The voucher reviews written from their callers (issue 22 item 7): "مرور اسناد" and
+' "اسناد حذف شده", each through the accounting window's side-bar item.
+Public Class VoucherReviewTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+    Private Shared Sub Voucher(y As Integer, s As Integer, sharh As String, amount As Integer, Optional del As String = Nothing)
+        Dim t1 = If(del Is Nothing, "sanad1", "Sanad1Del"), t2 = If(del Is Nothing, "sanad2", "Sanad2Del")
+        Dim extra = If(del Is Nothing, "", ",DelTime"), value = If(del Is Nothing, "", ",@t")
+        Exec("insert into " & t1 & " (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe" & extra & ",code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,@n,1,0,1,0" & value & ",'0','0','0','0','0')",
+             args:={"@y", y, "@s", s, "@d", set_data.date_roze, "@n", sharh, "@t", If(del, "")})
+        For Each side In {({1, amount, 0}), ({2, 0, amount})}
+            Exec("insert into " & t2 & " (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,sharh_articl,mab_bad,mab_bas" & extra & ",code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@r,'101001',1,1,1,0,0,@n,@b,@c" & value & ",'0','0','0','0','0')",
+                 args:={"@y", y, "@s", s, "@r", side(0), "@n", sharh, "@b", side(1), "@c", side(2), "@t", If(del, "")})
+        Next
+    End Sub
+
+    ' "مرور اسناد" lists the year's vouchers with their totals; the filter narrows them to a number
+    ' range, and a voucher opens from its row with its narration and lines.
+    <Fact>
+    Public Sub VouchersAreListedFilteredAndOpened()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Voucher(y, 1, "خرید نقدی", 5000)
+            Voucher(y, 2, "پرداخت حقوق", 7000)
+            Dim listed As New List(Of String)
+            Dim shown As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem8"),
+                Sub(f)
+                    Dim g = Ctl(Of DataGridView)(f, "GridAsnad")
+                    listed.Add(String.Join(";", Rows(g).Select(Function(r) r(0) & " " & r(3) & " " & Val(r(4)))))
+                    Press(f, "ButtonFilter")
+                    listed.Add(String.Join(";", Rows(g).Select(Function(r) r(0))))
+                    Choose(g, Function(r) Bound(r, "code_s") = "2")
+                End Sub,
+                Sub(filter)
+                    TypeIn(filter, "TextBox16", "2")
+                    TypeIn(filter, "TextBox15", "2")
+                    Press(filter, "Button3")
+                End Sub,
+                Sub(v) shown = Ctl(Of Control)(v, "TextBox1").Text & " " & Ctl(Of Control)(v, "TextBox3").Text & " " & Val(Ctl(Of Control)(v, "TextBox5").Text.Replace(",", "")) & " " & Ctl(Of DataGridView)(v, "DataGridView1").Rows.Count)
+            Assert.Equal({"1 خرید نقدی 5000;2 پرداخت حقوق 7000", "2"}, listed.ToArray())
+            Assert.True(shown.StartsWith("2 پرداخت حقوق 7000 "), shown & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
+    ' "اسناد حذف شده" lists the year's deleted vouchers; one opens with its lines.
+    <Fact>
+    Public Sub DeletedVoucherIsListedAndOpened()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from Sanad1Del where salmali=@y and code_dy='0'; delete from Sanad2Del where salmali=@y and code_dy='0'", args:={"@y", y})
+            Voucher(y, 3, "سند حذفی", 4000, "2024-03-01 10:00:00")
+            Dim listed As String = ""
+            Dim shown As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem56"),
+                Sub(f)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    listed = String.Join(";", Rows(g).Select(Function(r) r(0) & " " & r(2) & " " & Val(r(4))))
+                    Choose(g, Function(r) Bound(r, "code_s") = "3")
+                End Sub,
+                Sub(v) shown = Val(Ctl(Of Control)(v, "TextBox5").Text.Replace(",", "")) & " " & Ctl(Of DataGridView)(v, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.Equal("3 سند حذفی 4000", listed)
+            Assert.True(shown = "4000 2", shown & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+End Class
