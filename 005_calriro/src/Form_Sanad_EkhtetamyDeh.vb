@@ -1,23 +1,11 @@
 ''' <summary>
-''' Form_Sanad_EkhtetamyDeh: a form other forms open; it holds the controls and values they set and read.
+''' Form_Sanad_EkhtetamyDeh: the village's closing voucher (سند اختتامیه, NoeMali 3), the same job
+''' as Form_Sanad_Ekhtetamy; the voucher windows read its own TextBoxX2 while it is visible.
 ''' </summary>
 Public Class Form_Sanad_EkhtetamyDeh
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents TextBoxX2 As TextBox
+    Inherits Form_Sanad_Ekhtetamy
 
     Public Sub New()
-        Dim flow As New FlowLayoutPanel
-        flow.Dock = DockStyle.Fill
-        flow.AutoScroll = True
-        TextBoxX2 = New TextBox
-        TextBoxX2.Name = "TextBoxX2"
-        flow.Controls.Add(TextBoxX2)
-        Controls.Add(flow)
         Name = "Form_Sanad_EkhtetamyDeh"
-        Text = "Form_Sanad_EkhtetamyDeh"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
     End Sub
 End Class

@@ -68,4 +68,34 @@ Public Class VoucherReviewTests
             Assert.True(shown = "4000 2", shown & " / " & String.Join(" / ", seen))
         End Using
     End Sub
+
+    ' "دفتر روزنامه" lists each voucher's general-ledger accounts with their amounts; a row opens its voucher.
+    <Fact>
+    Public Sub JournalListsTheVouchersGeneralAccounts()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "صندوق", 1, 1, 1)
+            Account(y, "موجودی نقد", 1, 1)
+            Account(y, "سرمایه", 3, 1, 1)
+            Account(y, "سرمایه اولیه", 3, 1)
+            Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'آورده',1,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+            For Each l In {({1, 101001, 1, 9000, 0}), ({2, 301001, 3, 0, 9000})}
+                Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@r,@h,@g,1,1,0,0,@b,@c,'0','0','0','0','0')",
+                     args:={"@y", y, "@r", l(0), "@h", l(1).ToString(), "@g", l(2), "@b", l(3), "@c", l(4)})
+            Next
+            Dim listed As String = ""
+            Dim shown As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem11"),
+                Sub(f) Press(f, "ToolStripButton3"),
+                Sub(j)
+                    Dim g = Ctl(Of DataGridView)(j, "DataGridView1")
+                    listed = String.Join(";", Rows(g).Select(Function(r) r(0) & " " & r(2) & " " & r(3) & " " & Val(r(5)) & " " & Val(r(6))))
+                    Choose(g, Function(r) Bound(r, "code_hk") = "301")
+                End Sub,
+                Sub(v) shown = Ctl(Of Control)(v, "TextBox1").Text & " " & Ctl(Of Control)(v, "TextBox3").Text)
+            Assert.True(listed = "1 101 موجودی نقد 9000 0;1 301 سرمایه اولیه 0 9000", listed & " / " & String.Join(" / ", seen))
+            Assert.Equal("1 آورده", shown)
+        End Using
+    End Sub
 End Class
