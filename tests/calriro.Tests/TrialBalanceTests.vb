@@ -1,0 +1,60 @@
+Imports calriro
+
+' The related trial balances written from their callers (issue 22 item 7), through the accounting
+' window's side-bar items and Form_Show_Taraz4's load button.
+Public Class TrialBalanceTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+    ' A voucher whose lines carry related group 1, sub-group 2 ("پروژه آب").
+    Private Shared Sub Seed(y As Integer)
+        Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'; delete from zirgroh_vabaste where salmali=@y and code_dy='0'", args:={"@y", y})
+        Account(y, "صندوق", 1, 1, 1)
+        Account(y, "هزینه", 8, 1, 1)
+        Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,code_m1,code_m2,code_m3,name_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,2,0,0,0,N'پروژه آب','0','0','0','0','0')", args:={"@y", y})
+        Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'هزینه پروژه',1,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+        For Each l In {({1, 801001, 8, 6000, 0}), ({2, 101001, 1, 0, 6000})}
+            Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,code_mh,code_goroh,code_zirgoroh,code_m1,code_m2,code_m3,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@r,@h,@g,1,1,0,0,0,1,2,0,0,0,@b,@c,'0','0','0','0','0')",
+                 args:={"@y", y, "@r", l(0), "@h", l(1).ToString(), "@g", l(2), "@b", l(3), "@c", l(4)})
+        Next
+    End Sub
+
+    ' "تراز حسابهای وابسته": the related group's movement and balance over the year's vouchers.
+    <Fact>
+    Public Sub RelatedAccountsBalanceByGroup()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Dim listed As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem44"),
+                Sub(f)
+                    Ctl(Of ComboBox)(f, "ComboBox29").SelectedIndex = 2
+                    Press(f, "ToolStripButton3")
+                End Sub,
+                Sub(t)
+                    Press(t, "ButtonX1")
+                    listed = String.Join(";", Rows(Ctl(Of DataGridView)(t, "DataGridView1")).Select(Function(r) r(0) & " " & r(1) & " " & Val(r(2)) & " " & Val(r(3))))
+                End Sub)
+            Assert.True(listed = "12 پروژه آب 6000 6000", listed & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
+    ' "تراز حساب وابسته" at ledger level: each ledger account by its related group.
+    <Fact>
+    Public Sub LedgerAccountsBalanceByRelatedGroup()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Dim listed As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem18"),
+                Sub(f)
+                    Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                    Press(f, "ToolStripButton3")
+                End Sub,
+                Sub(t)
+                    Press(t, "ButtonX1")
+                    listed = String.Join(";", Rows(Ctl(Of DataGridView)(t, "DataGridView1")).Select(Function(r) r(0) & " " & Val(r(2)) & " " & Val(r(3))))
+                End Sub)
+            Assert.True(listed = "101001 0 6000;801001 6000 0", listed & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+End Class
