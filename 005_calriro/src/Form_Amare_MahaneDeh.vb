@@ -15,7 +15,7 @@ Public Class Form_Amare_MahaneDeh
     Public code_k1 As String = ""
     Public code_g2 As String = ""
     Public code_k2 As String = ""
-    Public noe As String = ""
+    Public noe As Integer ' a number, as the pickers compare it
 
     Public Sub New()
         Dim flow As New FlowLayoutPanel

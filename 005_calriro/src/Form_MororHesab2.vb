@@ -7,7 +7,7 @@ Public Class Form_MororHesab2
     Friend WithEvents c1 As ComboBox
     Friend WithEvents th1 As TextBox
     Friend WithEvents th2 As TextBox
-    Public noe As String = ""
+    Public noe As Integer ' a number, as the pickers compare it
     Public g1 As String = ""
     Public k1 As String = ""
     Public m1 As String = ""

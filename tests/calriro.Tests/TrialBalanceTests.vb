@@ -57,4 +57,29 @@ Public Class TrialBalanceTests
             Assert.True(listed = "101001 0 6000;801001 6000 0", listed & " / " & String.Join(" / ", seen))
         End Using
     End Sub
+
+    ' "تراز کل": F1 in the account box lists the general accounts (the picker asks each screen that
+    ' may have opened it, the comparative report's Form_MororHesab2 among them, whose noe is a
+    ' number) and the chosen one fills the box.
+    <Fact>
+    Public Sub GeneralTrialBalancePicksItsAccountWithF1()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Account(set_data.id_salmali, "هزینه های جاری", 8, 1)
+            Dim listed As String = ""
+            Dim picked As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem25"),
+                Sub(f)
+                    Key(Ctl(Of Control)(f, "TextBox5"), Keys.F1)
+                    picked = Ctl(Of Control)(f, "TextBox5").Text & " " & Ctl(Of Control)(f, "TextBox6").Text
+                End Sub,
+                Sub(p)
+                    Dim g = Ctl(Of DataGridView)(p, "DataGridView1")
+                    listed = String.Join(";", Rows(g).Select(Function(r) r(0)))
+                    Choose(g, Function(r) r.Cells(0).Value.ToString().Trim() = "801")
+                End Sub)
+            Assert.True(listed.Contains("801"), listed & " / " & String.Join(" / ", seen))
+            Assert.Equal("801 هزینه های جاری", picked)
+        End Using
+    End Sub
 End Class
