@@ -82,4 +82,30 @@ Public Class TrialBalanceTests
             Assert.Equal("801 هزینه های جاری", picked)
         End Using
     End Sub
+
+    ' "سود و زیان": the income and expense ledgers (groups 6 and 7) with their balances and the surplus.
+    <Fact>
+    Public Sub IncomeStatementShowsTheSurplus()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "صندوق", 1, 1, 1)
+            Account(y, "درآمد عوارض", 6, 1, 1)
+            Account(y, "حقوق و دستمزد", 7, 1, 1)
+            Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'عملیات',1,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+            For Each l In {({1, 101001, 1, 6000, 0}), ({2, 601001, 6, 0, 10000}), ({3, 701001, 7, 4000, 0})}
+                Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@r,@h,@g,1,1,0,0,@b,@c,'0','0','0','0','0')",
+                     args:={"@y", y, "@r", l(0), "@h", l(1).ToString(), "@g", l(2), "@b", l(3), "@c", l(4)})
+            Next
+            Dim listed As String = "", result As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem34"),
+                Sub(f)
+                    Press(f, "ToolStripButton3")
+                    listed = String.Join(";", Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(0) & " " & r(1) & " " & Val(r(2)) & " " & Val(r(3))))
+                    result = Ctl(Of Control)(f, "TextBox3").Text
+                End Sub)
+            Assert.True(listed = "601001 درآمد عوارض 10000 0;701001 حقوق و دستمزد 0 4000", listed & " / " & String.Join(" / ", seen))
+            Assert.Equal("6,000", result)
+        End Using
+    End Sub
 End Class
