@@ -1,15 +1,13 @@
 ''' <summary>
-''' Form_Budget_Pishnahadi_Hazine_Jari11: a form other forms open; it holds the controls and values they set and read.
+''' Form_Budget_Pishnahadi_Hazine_Jari11: the proposed current-expense budget the accounting window
+''' opens for the kinds and years the 1399 format does not name (a company, NoeMali 2, or a year
+''' before it): the same job on the same table (budje_pishnahadi_hazinejari) as
+''' Form_Budget_Pishnahadi_Hazine_Jari99, so it is that form.
 ''' </summary>
 Public Class Form_Budget_Pishnahadi_Hazine_Jari11
-    Inherits System.Windows.Forms.Form
-
+    Inherits Form_Budget_Pishnahadi_Hazine_Jari99
 
     Public Sub New()
         Name = "Form_Budget_Pishnahadi_Hazine_Jari11"
-        Text = "Form_Budget_Pishnahadi_Hazine_Jari11"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
     End Sub
 End Class

@@ -78,4 +78,35 @@ Public Class BudgetTests
             Assert.True("5000000/1" = line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString(), line.Rows(0)(0).ToString() & "/" & line.Rows(0)(1).ToString() & String.Join(" / ", seen))
         End Using
     End Sub
+
+    ' A company's (NoeMali 2) proposed revenue and current expense open in their forms
+    ' (Form_Budget_Pishnahadi_Daramad11a, _Hazine_Jari11), and a typed proposal is kept.
+    <Fact>
+    Public Sub CompanysProposedBudgetIsTyped()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        set_narmafzar.NoeMali = 2
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                ClearBudget(y)
+                Account(y, "حقوق کارکنان", 8, 1, 1, 1, 1)
+                Dim names As New List(Of String)
+                Dim seen = ClickThrough(w.Item("JariPishnahadi"),
+                    Sub(f)
+                        names.Add(f.Name)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_t2") = "1" AndAlso Bound(x, "code_g") = "8")
+                        g.CurrentCell = r.Cells(7)
+                        Typing(g, "900000")
+                    End Sub)
+                seen.AddRange(ClickThrough(w.Item("DaramadPishnahadi"), Sub(f) names.Add(f.Name)))
+                Assert.Equal({"Form_Budget_Pishnahadi_Hazine_Jari11", "Form_Budget_Pishnahadi_Daramad11a"}, names.ToArray())
+                Dim line = Query("select mab_pishnadi from budje_pishnahadi_hazinejari where salmali=@y and code_g=8 and code_t2=1 and code_dy='0'", args:={"@y", y})
+                Assert.True(line.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal(900000D, CDec(line.Rows(0)(0)))
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
 End Class
