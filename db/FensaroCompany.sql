@@ -5699,30 +5699,6 @@ FROM dbo.daryaft2 AS d
 WHERE d.mablag_chek > 0
 GO
 
-CREATE TABLE [dbo].[daftar_atabarat] (
-    [code_s] smallint NULL,
-    [r] smallint NULL,
-    [date_s] nvarchar(10) NULL,
-    [sharh_articl] nvarchar(500) NULL,
-    [bodje] numeric(18, 0) NULL,
-    [amalkard] numeric(18, 0) NULL,
-    [mande] numeric(18, 0) NULL,
-    [darsad] numeric(18, 2) NULL,
-    [code_g] smallint NULL,
-    [code_k] smallint NULL,
-    [code_m] smallint NULL,
-    [code_t] smallint NULL,
-    [code_t2] smallint NULL,
-    [sabt_m] bit NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[daryaftmaliprint] (
     [noe] smallint NULL,
     [code_d] int NULL,
@@ -7010,6 +6986,17 @@ CREATE VIEW [dbo].[sanad] AS SELECT        sanad1.salmali, sanad1.code_s, sanad1
 GO
 
 CREATE VIEW [dbo].[sanad_kol] AS SELECT        sanad.salmali, sanad.code_s, sanad.date_s, sanad.sharh, sanad.taraz, sanad.sabt_m, sanad.sabt_g, sanad.sum_bad, sanad.sum_bas, sanad.ekhtalaf, sanad.r,                          sanad.code_h, sanad.code_g, sanad.code_k, sanad.code_m, sanad.code_t, sanad.code_mh, LTRIM(RTRIM(sanad.sharh_articl)) AS sharh_articl, sanad.mab_bad, sanad.mab_bas,                           sanad.name_m, sanad.id, sanad.noe, sanad.noe_bad_bas, sanad.code_h_m, sanad.name_h_m, sanad.code_sal, sanad.sh_atf, sanad.noe_atf, kol_hasab.code_h AS code_hk,                          LTRIM(RTRIM(kol_hasab.name_k)) AS name_k, moein_hasab.code_h AS code_hm, LTRIM(RTRIM(moein_hasab.name_m)) AS name_mh, sanad.name_m AS name_t, sanad.shomare, sanad.code_a,                          sanad.code_sh, sanad.code_b, sanad.code_da, sanad.code_dy, sanad.chek, sanad.sh_fish, sanad.code_t2, sanad.code_goroh, sanad.code_zirgoroh, tafsili_hasab.code_h AS code_ht,                         LTRIM(RTRIM(tafsili_hasab.name_t)) AS name_ht, LTRIM(RTRIM(sanad.name_vabaste)) AS name_vabaste, code_hasab.name_m AS name_h, sanad.Atf FROM            sanad INNER JOIN                        kol_hasab ON sanad.salmali = kol_hasab.salmali AND sanad.code_g = kol_hasab.code_g AND sanad.code_k = kol_hasab.code_k AND sanad.code_a = kol_hasab.code_a AND                       sanad.code_sh = kol_hasab.code_sh AND sanad.code_b = kol_hasab.code_b AND sanad.code_da = kol_hasab.code_da AND sanad.code_dy = kol_hasab.code_dy INNER JOIN                      moein_hasab ON sanad.salmali = moein_hasab.salmali AND sanad.code_g = moein_hasab.code_g AND sanad.code_k = moein_hasab.code_k AND                      sanad.code_m = moein_hasab.code_m AND sanad.code_a = moein_hasab.code_a AND sanad.code_sh = moein_hasab.code_sh AND sanad.code_b = moein_hasab.code_b AND                     sanad.code_da = moein_hasab.code_da AND sanad.code_dy = moein_hasab.code_dy LEFT OUTER JOIN                    code_hasab ON sanad.code_t2 = code_hasab.code_t2 AND sanad.code_dy = code_hasab.code_dy AND sanad.code_da = code_hasab.code_da AND                    sanad.code_b = code_hasab.code_b AND sanad.code_sh = code_hasab.code_sh AND sanad.code_a = code_hasab.code_a AND sanad.code_t = code_hasab.code_t AND                   sanad.code_m = code_hasab.code_m AND sanad.code_k = code_hasab.code_k AND sanad.code_g = code_hasab.code_g AND sanad.salmali = code_hasab.salmali LEFT OUTER JOIN                 tafsili_hasab ON sanad.code_dy = tafsili_hasab.code_dy AND sanad.code_da = tafsili_hasab.code_da AND sanad.code_b = tafsili_hasab.code_b AND                 sanad.code_sh = tafsili_hasab.code_sh AND sanad.code_a = tafsili_hasab.code_a AND sanad.salmali = tafsili_hasab.salmali AND sanad.code_g = tafsili_hasab.code_g AND                  sanad.code_k = tafsili_hasab.code_k AND sanad.code_m = tafsili_hasab.code_m AND sanad.code_t = tafsili_hasab.code_t
+GO
+
+-- The credit ledgers' lines (Form_Show_Daftare_Etebarat reads them by position: 0 code_g, 4 and 5
+-- the debit and credit, 7 the voucher, 8 its date, 21 the line's narration): the voucher lines
+-- without the closing vouchers (noe 1, 2).
+CREATE VIEW [dbo].[daftar_atabarat] AS
+SELECT d.code_g, d.code_k, d.code_m, d.code_t, ISNULL(d.mab_bad, 0) AS mab_bad, ISNULL(d.mab_bas, 0) AS mab_bas, ISNULL(d.code_t2, 0) AS code_t2,
+       h.code_s, h.date_s, d.r, h.sabt_m, h.salmali, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy, h.sabt_g, h.noe, d.code_h, h.sharh, d.sharh_articl
+FROM dbo.sanad1 AS h INNER JOIN dbo.sanad2 AS d ON d.salmali = h.salmali AND d.code_s = h.code_s AND d.code_a = h.code_a AND d.code_sh = h.code_sh
+     AND d.code_b = h.code_b AND d.code_da = h.code_da AND d.code_dy = h.code_dy
+WHERE ISNULL(h.noe, 0) NOT IN (1, 2)
 GO
 
 CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy

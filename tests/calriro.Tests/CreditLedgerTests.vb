@@ -1,0 +1,71 @@
+Imports calriro
+
+' The credit ledgers written from their callers (issue 22 item 14) through "دفتر اعتبارات": an
+' approved budget line of 1,000,000 and a registered voucher spending 250,000 of it.
+Public Class CreditLedgerTests
+    Public Sub New()
+        SignedIn.Connect()
+    End Sub
+
+    Private Shared Sub Seed(y As Integer)
+        Exec("delete from budje_date where salmali=@y and code_dy='0'; delete from boje where salmali=@y and code_dy='0'; delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+        Account(y, "صندوق", 1, 1, 1)
+        Account(y, "حقوق کارکنان", 8, 1, 1, 1)
+        Exec("insert into budje_date (salmali,sabt_mosavab,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,'0','0','0','0','0')", args:={"@y", y})
+        Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,sabt_b,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,1,1,1,0,1000000,0,0,'801001001',1,'0','0','0','0','0')", args:={"@y", y})
+        Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'حقوق',1,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+        For Each l In {({1, "801001001", 8, 1, 250000, 0}), ({2, "101001", 1, 0, 0, 250000})}
+            Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,sharh_articl,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@r,@h,@g,1,1,@t,0,N'حقوق فروردین',@b,@c,'0','0','0','0','0')",
+                 args:={"@y", y, "@r", l(0), "@h", l(1), "@g", l(2), "@t", l(3), "@b", l(4), "@c", l(5)})
+        Next
+    End Sub
+
+    ' Outside the villages: the account is picked with F1 and the ledger loads with its button.
+    <Fact>
+    Public Sub CreditLedgerShowsWhatTheBudgetLineSpent()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Dim listed As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem6"),
+                Sub(f)
+                    Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                    Key(Ctl(Of Control)(f, "TextBox5"), Keys.F1)
+                    Press(f, "ToolStripButton3")
+                End Sub,
+                Sub(p) Picking(p, "801001001"),
+                Sub(s)
+                    Press(s, "ButtonX1")
+                    listed = String.Join(";", Ctl(Of DataGridView)(s, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Val(r.Cells(1).Value & "") & " " & Val(r.Cells(5).Value & "") & " " & Val(r.Cells(6).Value & "")))
+                End Sub)
+            Assert.True(listed = "0 0 1000000;1 250000 750000", listed & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
+    ' A village of a year before 1402, all its expenses: the ledger opens on the budget and what was spent.
+    <Fact>
+    Public Sub VillageCreditLedgerShowsAllExpenses()
+        Dim kind As Integer = set_narmafzar.NoeMali, year As Integer = set_data.salmali
+        Try
+            Using w = AccountingWindow.Open()
+                set_narmafzar.NoeMali = 3
+                set_data.salmali = 1401
+                Seed(set_data.id_salmali)
+                Dim listed As String = "", spent As String = ""
+                Dim seen = ClickThrough(w.Item("ButtonItem6"),
+                    Sub(f)
+                        Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 4
+                        Press(f, "ToolStripButton3")
+                    End Sub,
+                    Sub(s)
+                        listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) r(1) & " " & r(3) & " " & Val(r(5)) & " " & Val(r(6))))
+                        spent = Ctl(Of Control)(s, "TextBoxX7").Text
+                    End Sub)
+                Assert.True(listed = " مبلغ بودجه مصوب 0 1000000;1 حقوق فروردین 250000 750000", listed & " / " & String.Join(" / ", seen))
+                Assert.Equal("250,000", spent)
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+            set_data.salmali = year
+        End Try
+    End Sub
+End Class
