@@ -7043,22 +7043,21 @@ WHERE a.salmali = @code_salmali
 GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
 GO
 
--- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
--- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
--- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
--- @code_g1/@code_k1 .. @code_g2/@code_k2.
+-- Monthly statistics of budget heads, as Form_Show_Amare_mahane reads them by position: 0 code_g,
+-- 1 code_k, 2 name_k, 3 approved budget, 4 the head's code and 5 its name (the grid's first
+-- columns), 6 the registered result from @date_s_min to @date_s_max (received for revenue,
+-- group 7; spent otherwise; closing vouchers left out), 7 the amended budget; @noe = 1 limits the
+-- heads to @code_g1/@code_k1 .. @code_g2/@code_k2.
 CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
     @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
     @code_g2 int, @code_k2 int) AS
 SELECT k.code_g, k.code_k, k.name_k,
        (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+       k.code_h AS code_hk, k.name_k AS name_h,
+       (SELECT SUM(CASE WHEN k.code_g = 7 THEN s.mab_bas - s.mab_bad ELSE s.mab_bad - s.mab_bas END) FROM dbo.daftar_atabarat AS s
+            WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k AND s.sabt_m = 1
             AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
        (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
 FROM dbo.kol_hasab AS k

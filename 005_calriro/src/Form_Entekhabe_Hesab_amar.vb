@@ -1,15 +1,13 @@
 ''' <summary>
-''' Form_Entekhabe_Hesab_amar: a form other forms open; it holds the controls and values they set and read.
+''' Form_Entekhabe_Hesab_amar: the account picker of the monthly statistics (Form_Amare_Mahane's
+''' ButtonX5 and ButtonX1, noe 1 and 2): the general-account picker Form_Entekhabe_Hesab_koli
+''' already lists the accounts for that form and fills its range (TextBoxX7/X5, TextBoxX3/X2,
+''' code_g1/k1, code_g2/k2), so it is that picker.
 ''' </summary>
 Public Class Form_Entekhabe_Hesab_amar
-    Inherits System.Windows.Forms.Form
-
+    Inherits Form_Entekhabe_Hesab_koli
 
     Public Sub New()
         Name = "Form_Entekhabe_Hesab_amar"
-        Text = "Form_Entekhabe_Hesab_amar"
-        ClientSize = New Size(800, 500)
-        RightToLeft = RightToLeft.Yes
-        StartPosition = FormStartPosition.CenterScreen
     End Sub
 End Class

@@ -68,4 +68,52 @@ Public Class CreditLedgerTests
             set_data.salmali = year
         End Try
     End Sub
+
+    ' "آمار درآمد و هزینه" of a village: the year's budget of the head picked with its button
+    ' against what was spent, the difference and the share.
+    <Fact>
+    Public Sub VillageMonthlyStatisticsCompareBudgetAndSpending()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        Try
+            Using w = AccountingWindow.Open()
+                set_narmafzar.NoeMali = 3
+                Seed(set_data.id_salmali)
+                Account(set_data.id_salmali, "حقوق و دستمزد", 8, 1)
+                Dim listed As String = "", picked As String = ""
+                Dim seen = ClickThrough(w.Item("ButtonItem13"),
+                    Sub(f)
+                        Ctl(Of ComboBox)(f, "ComboBox3").SelectedIndex = 15
+                        Press(f, "ButtonX5")
+                        picked = Ctl(Of Control)(f, "TextBoxX7").Text & " " & Ctl(Of Control)(f, "TextBoxX3").Text
+                        Press(f, "ToolStripButton3")
+                    End Sub,
+                    Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView1"), Function(r) r.Cells(0).Value.ToString().Trim() = "801"),
+                    Sub(s)
+                        Press(s, "ButtonX1")
+                        listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) String.Join(" ", r.Take(6))))
+                    End Sub)
+                Assert.Equal("801 801", picked)
+                Assert.True(listed = "801 حقوق و دستمزد 1000000 250000 750000 25.00", listed & " / " & String.Join(" / ", seen))
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
+
+    ' Outside the villages the statistics' account range is picked in Form_Entekhabe_Hesab_amar.
+    <Fact>
+    Public Sub MonthlyStatisticsPickTheirAccountRange()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Account(set_data.id_salmali, "حقوق و دستمزد", 8, 1)
+            Dim picked As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem13"),
+                Sub(f)
+                    Press(f, "ButtonX5")
+                    picked = Ctl(Of Control)(f, "TextBoxX7").Text & " " & Ctl(Of Control)(f, "TextBoxX5").Text
+                End Sub,
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView1"), Function(r) r.Cells(0).Value.ToString().Trim() = "801"))
+            Assert.True(picked = "801 حقوق و دستمزد", picked & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
 End Class
