@@ -190,4 +190,42 @@ Public Class PlaceholderFormTests
             Assert.Equal(3D, CDec(Query("select mab_bad from sanad2 where salmali=@y and code_s=5 and code_dy='0'", args:={"@y", y}).Rows(0)(0)))
         End Using
     End Sub
+
+    ' The chart's "آدرس" of a ledger account: its holder's name, national number and address are
+    ' kept for that account (AddressAll), and show again when it is opened.
+    <Fact>
+    Public Sub AccountAddressIsKept()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Account(y, "بدهکاران", 1, 1, 3)
+            Exec("delete from AddressAll where salmali=@y and code_dy='0'", args:={"@y", y})
+            Dim open = Sub(f As Form, grid As String, code As Integer)
+                           Dim g = Ctl(Of DataGridView)(f, grid)
+                           Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Val(r.Cells(0).Value & "") = code)
+                           g.CurrentCell = row.Cells(0)
+                           Raise(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row.Index))
+                       End Sub
+            Dim shown As String = ""
+            Dim seen = ClickThrough(w.Item("تعریفسرفصلهایحسابداریToolStripMenuItem"),
+                Sub(f)
+                    open(f, "DataGridView1", 1)
+                    open(f, "DataGridView2", 1)
+                    TypeIn(f, "TextBoxX1", "3")
+                    Press(f, "Address")
+                    Press(f, "Address")
+                End Sub,
+                Sub(a)
+                    TypeIn(a, "te1", "رضایی")
+                    TypeIn(a, "te2", "علی")
+                    TypeIn(a, "te5", "0012345678")
+                    TypeIn(a, "te7", "خیابان اصلی پلاک ۲")
+                    Press(a, "ButtonSabt")
+                End Sub,
+                Sub(a) shown = Ctl(Of Control)(a, "te1").Text & " " & Ctl(Of Control)(a, "te5").Text)
+            Dim kept = Query("select name,nam,ShMeli,Address from AddressAll where salmali=@y and g=1 and k=1 and m=3 and code_dy='0'", args:={"@y", y})
+            Assert.True(kept.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"رضایی", "علی", "0012345678", "خیابان اصلی پلاک ۲"}, kept.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            Assert.Equal("رضایی 0012345678", shown)
+        End Using
+    End Sub
 End Class
