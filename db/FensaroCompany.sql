@@ -110,25 +110,6 @@ CREATE TABLE [dbo].[boje_a] (
 )
 GO
 
-CREATE TABLE [dbo].[boje_kol] (
-    [sum_mande] numeric(18, 0) NULL,
-    [code_t2] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [salmali] int NULL,
-    [code_h] char(20) NULL,
-    [fahal] int NULL,
-    [mab_m] numeric(18, 0) NULL
-)
-GO
-
 CREATE TABLE [dbo].[Budget_Omrani_Amaliat] (
     [salmali] int NULL,
     [code_sh] char(10) NULL,
@@ -300,7 +281,9 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
     [mab_motamem] numeric(18, 0) NULL,
     [tadad_motamem_p] numeric(10, 0) NULL,
     [mab_motamem_p] numeric(18, 0) NULL,
-    [DateSabt] nvarchar(10) NULL
+    [DateSabt] nvarchar(10) NULL,
+    [Mab1] numeric(18, 0) NOT NULL DEFAULT ((0)),
+    [Mab2] numeric(18, 0) NOT NULL DEFAULT ((0))
 )
 GO
 
@@ -5803,30 +5786,6 @@ FROM dbo.daryaft2 AS d
 WHERE d.mablag_chek > 0
 GO
 
-CREATE TABLE [dbo].[daftar_atabarat] (
-    [code_s] smallint NULL,
-    [r] smallint NULL,
-    [date_s] nvarchar(10) NULL,
-    [sharh_articl] nvarchar(500) NULL,
-    [bodje] numeric(18, 0) NULL,
-    [amalkard] numeric(18, 0) NULL,
-    [mande] numeric(18, 0) NULL,
-    [darsad] numeric(18, 2) NULL,
-    [code_g] smallint NULL,
-    [code_k] smallint NULL,
-    [code_m] smallint NULL,
-    [code_t] smallint NULL,
-    [code_t2] smallint NULL,
-    [sabt_m] bit NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[daryaftmaliprint] (
     [noe] smallint NULL,
     [code_d] int NULL,
@@ -6404,6 +6363,17 @@ FROM dbo.tafsili_hasab2 AS t2
      LEFT OUTER JOIN dbo.moein_hasab AS m ON m.salmali = t2.salmali AND m.code_g = t2.code_g AND m.code_k = t2.code_k AND m.code_m = t2.code_m AND m.code_a = t2.code_a AND m.code_sh = t2.code_sh AND m.code_b = t2.code_b AND m.code_da = t2.code_da AND m.code_dy = t2.code_dy
      LEFT OUTER JOIN dbo.tafsili_hasab AS t ON t.salmali = t2.salmali AND t.code_g = t2.code_g AND t.code_k = t2.code_k AND t.code_m = t2.code_m
         AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
+GO
+
+-- The year's budget lines (boje) as the budget forms and reports read them: the amount after
+-- amendments (sum_mande = approved + increases - decreases) and the account's name at its level.
+CREATE VIEW [dbo].[boje_kol] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.mab_m, b.mab_af, b.mab_ka, b.code_h, b.sabt_b, b.fahal,
+       b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.sabt_m, ISNULL(b.code_t2, 0) AS code_t2,
+       CAST(ISNULL(b.mab_m, 0) + ISNULL(b.mab_af, 0) - ISNULL(b.mab_ka, 0) AS numeric(18, 0)) AS sum_mande,
+       (SELECT TOP (1) s.name_h FROM dbo.serch_hasab AS s WHERE s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+           AND s.code_t = b.code_t AND s.code_t2 = ISNULL(b.code_t2, 0) AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy) AS name_t2
+FROM dbo.boje AS b
 GO
 
 -- Every account of the chart at each level (the voucher lines' code lookup, the account pickers):
@@ -7123,6 +7093,17 @@ UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, 
 UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, code_h_m, name_vabaste, code_m, code_t, code_t2, code_goroh, code_zirgoroh, 'vabaste' AS sath, shomare, sharh, sh_fish, code_a, code_sh, code_b, code_da, code_dy, sharh_articl, noe_bad_bas, r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  (code_goroh > '0')
 GO
 
+-- The credit ledgers' lines (Form_Show_Daftare_Etebarat reads them by position: 0 code_g, 4 and 5
+-- the debit and credit, 7 the voucher, 8 its date, 21 the line's narration): the voucher lines
+-- without the closing vouchers (noe 1, 2).
+CREATE VIEW [dbo].[daftar_atabarat] AS
+SELECT d.code_g, d.code_k, d.code_m, d.code_t, ISNULL(d.mab_bad, 0) AS mab_bad, ISNULL(d.mab_bas, 0) AS mab_bas, ISNULL(d.code_t2, 0) AS code_t2,
+       h.code_s, h.date_s, d.r, h.sabt_m, h.salmali, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy, h.sabt_g, h.noe, d.code_h, h.sharh, d.sharh_articl
+FROM dbo.sanad1 AS h INNER JOIN dbo.sanad2 AS d ON d.salmali = h.salmali AND d.code_s = h.code_s AND d.code_a = h.code_a AND d.code_sh = h.code_sh
+     AND d.code_b = h.code_b AND d.code_da = h.code_da AND d.code_dy = h.code_dy
+WHERE ISNULL(h.noe, 0) NOT IN (1, 2)
+GO
+
 CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy
 GO
 
@@ -7167,22 +7148,21 @@ WHERE a.salmali = @code_salmali
 GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
 GO
 
--- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
--- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
--- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
--- @code_g1/@code_k1 .. @code_g2/@code_k2.
+-- Monthly statistics of budget heads, as Form_Show_Amare_mahane reads them by position: 0 code_g,
+-- 1 code_k, 2 name_k, 3 approved budget, 4 the head's code and 5 its name (the grid's first
+-- columns), 6 the registered result from @date_s_min to @date_s_max (received for revenue,
+-- group 7; spent otherwise; closing vouchers left out), 7 the amended budget; @noe = 1 limits the
+-- heads to @code_g1/@code_k1 .. @code_g2/@code_k2.
 CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
     @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
     @code_g2 int, @code_k2 int) AS
 SELECT k.code_g, k.code_k, k.name_k,
        (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+       k.code_h AS code_hk, k.name_k AS name_h,
+       (SELECT SUM(CASE WHEN k.code_g = 7 THEN s.mab_bas - s.mab_bad ELSE s.mab_bad - s.mab_bas END) FROM dbo.daftar_atabarat AS s
+            WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k AND s.sabt_m = 1
             AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
        (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
 FROM dbo.kol_hasab AS k
