@@ -111,10 +111,14 @@ Friend Module Jobs
              year, g, k, m, t, t2, approved, amended, share, c(0), c(1), c(2), c(3), c(4))
     End Sub
 
-    ''' <summary>Removes what the tests seeded (every row of province 91, the company and the user's rights).</summary>
+    ''' <summary>
+    ''' Removes what the tests seeded (every row of province 91, the company and the user's rights).
+    ''' The consolidated database's tables are emptied: a village's sending (another part's job) leaves
+    ''' its councils and fiscal year there, and the main window takes the latest year it holds.
+    ''' </summary>
     Friend Sub Clean()
         For Each t In {"sanad1", "sanad2", "Coding", "dehyari", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "zamayem", "Ersal", "sal_mali"}
-            Exec(Db("CalriRoRAD"), "delete from " & t & " where " & If(t = "Coding", "CodeA", "code_a") & " = '91'")
+            Exec(Db("CalriRoRAD"), "delete from " & t)
         Next
         For Each t In {"dehyarientekab", "Ostan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
             Exec(Db("CalriRoRADSys"), "delete from " & t & " where code_a = '91'")
