@@ -28,6 +28,40 @@ Module Driving
         set_data.salmali = Sal
     End Sub
 
+    ''' <summary>
+    ''' A new voucher typed in the voucher window (its menu item on the accounting window) as a person
+    ''' does: New, the description and Enter, each line (account code, amount cell: 5 debit or 6
+    ''' credit, amount) typed into the first row with a line inserted before each next one, and Save.
+    ''' Returns the voucher's number; seen gets the messages answered on the way.
+    ''' </summary>
+    Function TypedVoucher(main As Form, description As String, lines As String()(), Optional seen As List(Of String) = Nothing) As Integer
+        Dim code_s As Integer = 0
+        Dim shown = Working(Item(main, "سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
+                            Sub(f)
+                                Click(Item(f, "NewToolStripButton"))
+                                Ctl(Of Control)(f, "TextBox3").Text = description
+                                Raise(Ctl(Of Control)(f, "TextBox3"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                code_s = CInt(Val(Ctl(Of Control)(f, "TextBox1").Text))
+                                Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                For Each line In lines
+                                    If grid.Rows(0).Cells(1).Value & "" <> "" Then Click(Item(f, "ToolStripMenuItem1"))
+                                    Typing(grid, 0, 1, line(0))
+                                    Typing(grid, 0, CInt(line(1)), line(2))
+                                Next
+                                Click(Item(f, "SaveToolStripButton"))
+                            End Sub)
+        If seen IsNot Nothing Then seen.AddRange(shown)
+        Return code_s
+    End Function
+
+    ' A cell typed as a person does: the cell is entered, edited and left.
+    Private Sub Typing(grid As DataGridView, row As Integer, cell As Integer, text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(cell)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
     ''' <summary>A menu or side-bar item of a window, by its name.</summary>
     Function Item(f As Form, name As String) As Object
         Return f.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f)

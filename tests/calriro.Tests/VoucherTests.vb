@@ -13,21 +13,9 @@ Public Class VoucherTests
         Dim main = MainWindow()
         SeedChart()
         Dim code_s As Integer = 0
+        Dim seen As New List(Of String)
         Try
-            Dim seen = Working(Item(main, "سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
-                               Sub(f)
-                                   Click(Item(f, "NewToolStripButton"))
-                                   Ctl(Of Control)(f, "TextBox3").Text = "خرید نقدی"
-                                   Raise(Ctl(Of Control)(f, "TextBox3"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                                   code_s = CInt(Val(Ctl(Of Control)(f, "TextBox1").Text))
-                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
-                                   For Each line In {({"301001", "6", "9000"}), ({"101001", "5", "9000"})}
-                                       If grid.Rows(0).Cells(1).Value & "" <> "" Then Click(Item(f, "ToolStripMenuItem1"))
-                                       Typing(grid, 0, 1, line(0))
-                                       Typing(grid, 0, CInt(line(1)), line(2))
-                                   Next
-                                   Click(Item(f, "SaveToolStripButton"))
-                               End Sub)
+            code_s = TypedVoucher(main, "خرید نقدی", {({"301001", "6", "9000"}), ({"101001", "5", "9000"})}, seen)
             Dim lines = Query("select code_g,code_k,code_m,mab_bad,mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", Year, "@s", code_s})
             Assert.Equal({"1 1 1 9000 0", "3 1 1 0 9000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CDec(v).ToString("0")))).ToArray())
             Assert.True(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=@s and code_dy='0'", args:={"@y", Year, "@s", code_s}).Rows(0)(0)), String.Join(" / ", seen))
@@ -35,13 +23,5 @@ Public Class VoucherTests
             Exec("delete from sanad1 where salmali=@y and code_s=@s and code_dy='0'; delete from sanad2 where salmali=@y and code_s=@s and code_dy='0'", args:={"@y", Year, "@s", code_s})
             Leave(main)
         End Try
-    End Sub
-
-    ' A cell typed as a person does: the cell is entered, edited and left.
-    Private Sub Typing(grid As DataGridView, row As Integer, cell As Integer, text As String)
-        grid.CurrentCell = grid.Rows(row).Cells(cell)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.EndEdit()
     End Sub
 End Class
