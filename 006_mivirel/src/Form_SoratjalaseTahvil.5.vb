@@ -148,9 +148,8 @@ Partial Public Class Form_SoratjalaseTahvil
     ''' Integer and stay 0 until assigned.
     ''' </summary>
     Private Sub sabt1()
-        ' Nothing is written when TextBox1 equals TextBox22 after trimming. This includes the case
-        ' where both are blank.
-        If Trim(TextBox1.Text) = Trim(TextBox22.Text) Then Exit Sub
+        ' Nothing is written unless TextBox1 still equals TextBox22, the record this form holds.
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then Exit Sub
 
         If TextBox1.Text <> "" Then
             Dim Comm As New SqlCommand
@@ -212,7 +211,7 @@ Partial Public Class Form_SoratjalaseTahvil
     ''' </summary>
     Private Sub sabt2()
         ' Uses the same skip rule as sabt1.
-        If Trim(TextBox1.Text) = Trim(TextBox22.Text) Then Exit Sub
+        If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then Exit Sub
 
         ' This checks for visible columns, counting partly shown ones. It does not count rows.
         If DataGridView1.DisplayedColumnCount(True) > 0 Then

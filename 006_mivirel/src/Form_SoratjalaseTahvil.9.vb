@@ -186,7 +186,8 @@ Partial Public Class Form_SoratjalaseTahvil
                 ' more.
                 If Val(Replace(TextBox4.Text, ",", "")) = 0 Then Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", , MessageBoxIcon.Error) : Exit Sub
 
-                Dim sabt_sanada As New Form_sabt_sanada
+                ' The accounting part's voucher window, which posts the minutes set_data.code_s -3 names.
+                Dim sabt_sanada As New calriro.Form_sabt_sanada
                 ' "-3" means no voucher yet. After the dialog, a value below 1 means nothing was
                 ' posted, and the record is left unmarked.
                 set_data.code_s = "-3"

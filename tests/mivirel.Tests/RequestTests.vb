@@ -110,7 +110,7 @@ Public Class RequestTests
     End Sub
 
     <Fact>
-    Public Sub HandoverLineTakesItsWorkRequestFromThePicker()
+    Public Sub HandoverIsWrittenWithItsLineFromTheWorkRequestPicker()
         Records.Base()
         Sql("delete from SoratjalaseTahvil1 where salmali=@p0", CInt(Year))
         Sql("delete from SoratjalaseTahvil2 where salmali=@p0", CInt(Year))
@@ -132,11 +132,20 @@ Public Class RequestTests
                             list.CurrentCell = list.Rows(0).Cells(0)
                             Press(list, Keys.Enter)
                         End Sub)
+                    ' The line's unit value, the asset account (102/1) and the unit taking it (101/1);
+                    ' then the date again, which saves the header with the line's total.
+                    Cell(grid, 0, 11, 500000)
+                    Cell(grid, 0, 5, 1)
+                    Cell(grid, 0, 7, 1)
+                    SetText(f, "TextBox2", "1402/07/11")
+                    Press(Member(f, "TextBox2"), Keys.Enter)
                 End Sub)
         Finally
             t.Stop()
         End Try
         Assert.Equal(CStr(Anbar), Sql("select code_a from SoratjalaseTahvil1 where salmali=@p0", CInt(Year)).ToString().Trim())
         Assert.Equal(2, CInt(Sql("select tadad from SoratjalaseTahvil2 where salmali=@p0 and code_gKh=1 and rKh=1 and code_k=31", CInt(Year))))
+        Assert.Equal(500000, CInt(Sql("select mab_v from SoratjalaseTahvil2 where salmali=@p0 and code_k_m=102 and code_m_m=1 and code_k_t=101 and code_m_t=1", CInt(Year))))
+        Assert.Equal(1000000, CInt(Sql("select sum_k from SoratjalaseTahvil1 where salmali=@p0 and date='1402/07/11'", CInt(Year))))
     End Sub
 End Class
