@@ -1497,36 +1497,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
 )
 GO
 
-CREATE TABLE [dbo].[daftar_amval] (
-    [sh_amval] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [name_a] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [date_g] nvarchar(10) NULL,
-    [code_k] int NULL,
-    [code_g_k] int NULL,
-    [code_m_k] int NULL,
-    [name_k] nvarchar(100) NULL,
-    [tadad_g] nvarchar(50) NULL,
-    [mab_v_g] int NULL,
-    [sh_darkhast] numeric(6, 0) NULL,
-    [code_h] char(20) NULL,
-    [date_h] nvarchar(10) NULL,
-    [tadad_h] nvarchar(50) NULL,
-    [mab_v_h] int NULL,
-    [Sath] nvarchar(50) NULL,
-    [code_m_m] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [code_f] int NULL,
-    [date_f] nvarchar(10) NULL,
-    [sh_soratjalase] nvarchar(50) NULL,
-    [Mab] numeric(18, 0) NULL,
-    [mojode] nvarchar(50) NULL
-)
-GO
-
 CREATE TABLE [dbo].[ertabat_zirgroh_vabaste_show] (
     [code_zirgroh] int NULL,
     [name_m] nvarchar(50) NULL,
@@ -1684,6 +1654,39 @@ GO
 -- The code ALTERs this view at start once it has added code_dy; until then
 -- those columns read NULL here.
 CREATE VIEW [dbo].[mojode_aval_dore_amval_vahedha_show] AS SELECT        mojode_aval_dore_amval_vahedha.salmali, mojode_aval_dore_amval_vahedha.code, mojode_aval_dore_amval_vahedha.date,        mojode_aval_dore_amval_vahedha.code_a, mojode_aval_dore_amval_vahedha.r, mojode_aval_dore_amval_vahedha.code_k,      mojode_aval_dore_amval_vahedha.name_k, mojode_aval_dore_amval_vahedha.vahad, mojode_aval_dore_amval_vahedha.tadad,      mojode_aval_dore_amval_vahedha.mablag_v, mojode_aval_dore_amval_vahedha.mablag_k, mojode_aval_dore_amval_vahedha.name_a,     mojode_aval_dore_amval_vahedha.sabt, mojode_aval_dore_amval_vahedha.falag, mojode_aval_dore_amval_vahedha.code_k_g,       mojode_aval_dore_amval_vahedha.code_k_k, mojode_aval_dore_amval_vahedha.sh_amval, mojode_aval_dore_amval_vahedha.code_k_m,      mojode_aval_dore_amval_vahedha.code_m_m, hasab_moein.name2 AS name_m, hasab_moein.code_h AS code_h_m,    mojode_aval_dore_amval_vahedha.code_k_t, mojode_aval_dore_amval_vahedha.code_m_t, hasab_moein_1.name2 AS name_t,    hasab_moein_1.code_h AS code_h_t, NULL AS [code_dy]  FROM            mojode_aval_dore_amval_vahedha LEFT OUTER JOIN   hasab_moein AS hasab_moein_1 ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein_1.salmali AND    mojode_aval_dore_amval_vahedha.code_k_t = hasab_moein_1.code1 AND   mojode_aval_dore_amval_vahedha.code_m_t = hasab_moein_1.code2 LEFT OUTER JOIN  hasab_moein ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein.salmali AND       mojode_aval_dore_amval_vahedha.code_k_m = hasab_moein.code1 AND     mojode_aval_dore_amval_vahedha.code_m_m = hasab_moein.code2
+GO
+
+-- The asset register (Form_gozarsh_amval's reports and the code's view daftar_amvalAsli read it):
+-- each asset of an asset receipt, of the opening assets and of the opening assets of the units, with
+-- its issue and its sale or scrapping, and each transfer between units (mojode 3, 1, 2, 4, 5), as
+-- Form_main's function daftar_amvalfu gives it, over the one village this database holds.
+CREATE VIEW [dbo].[daftar_amval] AS
+SELECT g_anbar.salmali, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.code_g, g_anbar.date AS date_g, g_anbar.code_k, g_anbar.code_g_k, g_anbar.code_m_k,
+       g_anbar.name2 AS name_k, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g, g_anbar.sh_darkhast, havale_a.code_h, havale_a.date AS date_h, havale_a.tadad AS tadad_h,
+       havale_a.mab_v AS mab_v_h, 2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.sh_amval, g_anbar.noe, forosh_amval.code_f,
+       forosh_amval.date_f, forosh_amval.sh_soratjalase, forosh_amval.mab, '3' AS mojode
+FROM g_anbar LEFT OUTER JOIN havale_a ON g_anbar.sh_amval = havale_a.sh_amval LEFT OUTER JOIN forosh_amval ON g_anbar.sh_amval = forosh_amval.sh_amval
+WHERE g_anbar.noe = 'b'
+UNION
+SELECT mojode_aval_dore_amval.salmali, mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.code, mojode_aval_dore_amval.date,
+       mojode_aval_dore_amval.code_k, mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, mojode_aval_dore_amval.tadad,
+       mojode_aval_dore_amval.mablag_v, 0, havale_a_1.code_h, havale_a_1.date, havale_a_1.tadad, havale_a_1.mab_v, 2, havale_a_1.code_m_m,
+       havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, mojode_aval_dore_amval.sh_amval, 'b', forosh_amval_1.code_f, forosh_amval_1.date_f, forosh_amval_1.sh_soratjalase,
+       forosh_amval_1.mab, '1'
+FROM mojode_aval_dore_amval LEFT OUTER JOIN forosh_amval AS forosh_amval_1 ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval
+     LEFT OUTER JOIN havale_a AS havale_a_1 ON mojode_aval_dore_amval.sh_amval = havale_a_1.sh_amval
+UNION
+SELECT v.salmali, v.code_a, v.name_a, 0, '', v.code_k, v.code_k_g, v.code_k_k, v.name_k, 0, 0, 0, v.code, v.date, v.tadad, v.mablag_v, 2, v.code_m_m, v.name_m,
+       v.code_m_t, v.name_t, v.sh_amval, 'b', forosh_amval.code_f, forosh_amval.date_f, forosh_amval.sh_soratjalase, forosh_amval.mab, '2'
+FROM mojode_aval_dore_amval_vahedha_show AS v LEFT OUTER JOIN forosh_amval ON v.sh_amval = forosh_amval.sh_amval
+UNION
+SELECT e.salmali, havale_a.code_a, havale_a.name_a, '0', '', e.code_h_k, e.code_k_k, e.code_m_k, e.name_k, '0', '0', 0, e.Id, e.Date, e.tadad, e.mab_v, '0',
+       e.CodeMMagsad, e.name_h_Magdad, e.CodeMTahvilgirande, e.name_h_Tahvilgirande, e.IdAmval, 'b', '0', '', '', '0', '4'
+FROM entagal_amval_show AS e INNER JOIN havale_a ON e.IdAmval = havale_a.sh_amval
+UNION
+SELECT e.salmali, u.code_a, u.name_a, '0', '', e.code_h_k, e.code_k_k, e.code_m_k, e.name_k, '0', '0', 0, e.Id, e.Date, e.tadad, e.mab_v, '0',
+       e.CodeMMagsad, e.name_h_Magdad, e.CodeMTahvilgirande, e.name_h_Tahvilgirande, e.IdAmval, 'b', '0', '', '', '0', '5'
+FROM entagal_amval_show AS e INNER JOIN mojode_aval_dore_amval_vahedha AS u ON e.IdAmval = u.sh_amval
 GO
 
 CREATE VIEW [dbo].[daftar_anbar]  AS  SELECT     g_anbar.salmali, g_anbar.code_a, g_anbar.name, g_anbar.code_g, isnull(g_anbar.date,'') AS date_g, g_anbar.code_k,       g_anbar.code_g_k, g_anbar.code_m_k, g_anbar.name2, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g,      g_anbar.sh_darkhast, havale_a.code_h, isnull(havale_a.date,'') AS date_h, havale_a.tadad AS tadad_h, havale_a.mab_v AS mab_v_h,      2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.r, g_anbar.date  FROM         g_anbar INNER JOIN      havale_a ON g_anbar.salmali = havale_a.salmali AND g_anbar.code_a = havale_a.code_a AND       g_anbar.code_g = havale_a.sh_gabz_r AND g_anbar.noe = 'a' AND havale_a.noe = 'a' AND       g_anbar.tadad = havale_a.tadad AND g_anbar.code_g_k = havale_a.code_k_k AND       g_anbar.code_m_k = havale_a.code_m_k  UNION  SELECT     g_anbar_1.salmali, g_anbar_1.code_a, g_anbar_1.name AS name_a, g_anbar_1.code_g,isnull( g_anbar_1.date,'') AS date_g, g_anbar_1.code_k,       g_anbar_1.code_g_k, g_anbar_1.code_m_k, g_anbar_1.name2 AS name_k, g_anbar_1.tadad AS tadad_g, g_anbar_1.mab_v AS mab_v_g,      g_anbar_1.sh_darkhast, havale_a_1.code_h, isnull(havale_a_1.date,'') AS date_h, havale_a_1.tadad AS tadad_h, havale_a_1.mab_v AS mab_v_h, 1 AS sath,        havale_a_1.code_m_m, havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, g_anbar_1.r, g_anbar_1.date  FROM         g_anbar AS g_anbar_1 LEFT OUTER JOIN    havale_a AS havale_a_1 ON g_anbar_1.noe = havale_a_1.noe AND g_anbar_1.salmali = havale_a_1.salmali AND       g_anbar_1.code_a = havale_a_1.code_a AND g_anbar_1.code_g = havale_a_1.sh_gabz_r  WHERE     (havale_a_1.code_h IS NULL) AND (g_anbar_1.noe = 'a')  UNION  SELECT     havale_a_2.salmali, havale_a_2.code_a, havale_a_2.name_a, g_anbar_2.code_g, isnull(g_anbar_2.date,'') AS date_g, havale_a_2.code_h_k,             havale_a_2.code_k_k, havale_a_2.code_m_k, havale_a_2.name_k, g_anbar_2.tadad AS tadad_g, g_anbar_2.mab_v AS mab_v_g,             g_anbar_2.sh_darkhast, havale_a_2.code_h, isnull(havale_a_2.date,'') AS date_h, havale_a_2.tadad AS tadad_h, havale_a_2.mab_v AS mab_v_h, 3 AS sath,             havale_a_2.code_m_m, havale_a_2.name_m, havale_a_2.code_m_t, havale_a_2.name_t, havale_a_2.r, havale_a_2.date  FROM         g_anbar AS g_anbar_2 RIGHT OUTER JOIN      havale_a AS havale_a_2 ON g_anbar_2.noe = havale_a_2.noe AND g_anbar_2.salmali = havale_a_2.salmali AND       g_anbar_2.code_a = havale_a_2.code_a AND g_anbar_2.code_g = havale_a_2.sh_gabz_r   WHERE     (g_anbar_2.code_g IS NULL) AND (havale_a_2.noe = 'a')

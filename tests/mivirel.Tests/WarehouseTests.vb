@@ -171,6 +171,25 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub AssetRegisterPrintsTheAssetOfAnAssetReceipt()
+        Records.Base()
+        ClearDocuments()
+        Dim rows As DataTable = Nothing
+        Dim t = Answer()
+        Try
+            AssetReceipt()
+            Within(Of Form_gozarsh_amval)(Sub() Item(Main, "گزارشاموالToolStripMenuItem").PerformClick(),
+                Sub(f) Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
+                    Sub(g) rows = CType(CType(Member(g, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0), DataGridView).DataSource))
+        Finally
+            t.Stop()
+        End Try
+        ' The desk of asset receipt 1, received on 1402/05/02 at 800,000 in the warehouse, not issued.
+        Dim desk = rows.Rows.Cast(Of DataRow).Single(Function(r) Val(r("salmali") & "") = CInt(Year) AndAlso r("name_k").ToString() = "میز")
+        Assert.Equal({"1", "1402/05/02", "800000", Anbar.ToString(), "", "3"}, {"code_g", "date_g", "mab_v_g", "code_a", "code_h", "mojode"}.Select(Function(c) Trim(desk(c) & "")).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub GoodsIssueIsWrittenAndRegisteredWithItsTotal()
         Records.Base()
         ClearDocuments()
