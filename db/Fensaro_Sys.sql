@@ -67,7 +67,7 @@ CREATE TABLE [dbo].[shercat] (
     [chappayankarvakarayijoda] int NULL DEFAULT ((0)),
     [SabtHogogBadonSanadMAhGAbl] int NULL DEFAULT ((0)),
     [adammohasebebimemaliyatmoavage] int NULL DEFAULT ((0)),
-    [RondkardanHogog] nvarchar(50) NULL,
+    [RondkardanHogog] nvarchar(50) NULL DEFAULT ((0)),
     [AdamersalSamaneDeh] int NULL DEFAULT ((0)),
     [DeleteSanadSazman] int NULL DEFAULT ((0)),
     [DastrasiKarbaranJadid] int NULL DEFAULT ((0)),
