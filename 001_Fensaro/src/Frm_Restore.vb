@@ -23,9 +23,6 @@ Public Class Frm_Restore
 
     End Sub
     Sub Restor()
-        ' This local table shadows the class-level dt, so filling it here leaves the field read in
-        ' ButtonX2_Click untouched.
-        Dim dt As New DataTable
         ' Column 0 is the main database name and column 1 the services name; with no row for the
         ' company nothing is restored and no message is shown.
         dt = objDBfunctions.FunQry_Sys(" select database_name,DataKh from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
