@@ -23,22 +23,22 @@ Public Class BackupTests
         End Try
     End Sub
 
+    ' The full backup of the company the sign-in chose; the restore leaves no company chosen
+    ' (outside village accounting), and it is chosen again as the other tests find it.
     <Fact>
     Public Sub FullBackupThenRestoreBringsBackTheCompanyRows()
         SignedIn.Connect()
-        JobsTests.SeedCompany(9301, "پشتیبان کلی", "FensaroCompany")
-        modPublic.id_shercat = 9301
         SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9301)
         SignedIn.Sql(set_data.con, "insert into d_chart (id, onvan) values (@p0, @p1)", 9301, "پیش از پشتیبان")
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_full_" & Guid.NewGuid().ToString("N").Substring(0, 6))
         IO.Directory.CreateDirectory(dir)
-        Dim file As String = IO.Path.Combine(dir, "FullBakup_FensaroCompany_1403.bak")
-        Dim main As Form = SignInTests.DefaultForm("Fensaro_Frm_main")
+        Dim file As String = IO.Path.Combine(dir, "FullBakup_" & SignedIn.CompanyDb & "_1403.bak")
+        Dim main As Form = SignedIn.Main
         Dim restore As Frm_Restore = CType(SignInTests.DefaultForm("Frm_Restore"), Frm_Restore)
         Try
             Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK,
                 Sub() Choosing(CType(SignedIn.Field(main, "SaveFileDialog1"), FileDialog), file,
-                               Sub() CType(SignedIn.Field(main, "ToolStripMenuItem9"), ToolStripMenuItem).PerformClick()))
+                               Sub() SignedIn.Press(SignedIn.Field(main, "ToolStripMenuItem9"))))
             Assert.True(IO.File.Exists(file), String.Join(" / ", shown))
             ' A row lost after the backup, which the restore brings back.
             SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9301)
@@ -50,17 +50,14 @@ Public Class BackupTests
                                            CType(SignedIn.Field(restore, "ButtonX2"), Button).PerformClick()
                                        End Sub
             restoring.Start()
-            shown = SignedIn.Answering(DialogResult.Yes, Sub() CType(SignedIn.Field(main, "ToolStripMenuItem10"), ToolStripMenuItem).PerformClick())
+            shown = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Press(SignedIn.Field(main, "ToolStripMenuItem10")))
             restoring.Stop()
-            set_data.con.Close()
             SignedIn.Connect()
             Dim row As DataTable = SignedIn.Sql(set_data.con, "select onvan from d_chart where id=@p0", 9301)
             Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
             Assert.Equal("پیش از پشتیبان", row.Rows(0)(0).ToString)
         Finally
             If set_data.con.State = ConnectionState.Open Then SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9301)
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9301)
-            modPublic.id_shercat = 0
             IO.Directory.Delete(dir, True)
         End Try
     End Sub

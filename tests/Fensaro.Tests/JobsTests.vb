@@ -193,7 +193,10 @@ Public Class JobsTests
                 Assert.Equal("سند روستا", sent.Rows(0)("sharh").ToString)
                 Assert.Equal(CInt(year), CInt(sent.Rows(0)("salmali")))
             Finally
-                Sql(cen, "delete from sanad1 where code_a=@p0", "03")
+                ' The send also writes the village's year and sending; the consolidated reports read every year there.
+                For Each t As String In {"sanad1", "sal_mali", "Ersal"}
+                    Sql(cen, "delete from " & t & " where code_a=@p0", "03")
+                Next
                 For Each t As String In {"astan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
                     Sql(co, "delete from " & t & " where code_a='03'")
                 Next

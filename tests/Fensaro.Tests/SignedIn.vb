@@ -67,6 +67,8 @@ Module SignedIn
                                                                               End Sub)
             End If
         End If
+        ' Saving or restoring a company leaves none chosen: the user chooses it again there.
+        If modPublic.id_shercat = 0 Then Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
         ' The main window's clock (Timer1) reopens the company connection the same way.
         If set_data.con_Sys.State <> ConnectionState.Open Then set_data.con_Sys.Open()
         If set_data.con.State <> ConnectionState.Open Then set_data.con.Open()
