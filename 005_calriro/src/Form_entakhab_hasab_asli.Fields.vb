@@ -6,6 +6,4 @@ Partial Class Form_entakhab_hasab_asli
     Public name_form As String = ""
     Public noe As String = ""
     Public noe_form As String = ""
-    ' The accounts listed, the form's own as in its sibling pickers: the session's rights row stays in set_data.dtab.
-    Dim dtab As New DataTable
 End Class
