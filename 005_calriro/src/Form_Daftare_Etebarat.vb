@@ -68,9 +68,6 @@ Partial Public Class Form_Daftare_Etebarat
     Private Sub TextBox5_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox5.KeyDown
         If e.KeyCode <> Keys.F1 Then Exit Sub
         noe = 1
-        ' The picker compares its own noe with numbers before it lists the accounts; none of its
-        ' kinds is this form's.
-        Form_entakhab_hasab_asli.noe = 0
         Form_entakhab_hasab_asli.ShowDialog()
         noe = 0
     End Sub

@@ -56,8 +56,6 @@ Public Class Form_Tarife_Daste_Chek
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.F1 Then
-            ' The picker's own kinds (noe) are for other callers; this one lists the bank accounts.
-            Form_entakhab_hasab_asli.noe = 0
             Form_entakhab_hasab_asli.ShowDialog()
         End If
     End Sub

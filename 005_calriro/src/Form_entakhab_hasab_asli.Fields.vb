@@ -4,6 +4,6 @@ Partial Class Form_entakhab_hasab_asli
     Public id_r As String = ""
     Public mab_chek As String = ""
     Public name_form As String = ""
-    Public noe As String = ""
+    Public noe As Integer
     Public noe_form As String = ""
 End Class

@@ -37,6 +37,32 @@ Public Class VoucherTests
         End Try
     End Sub
 
+    ' F1 on a line opens the account picker (Form_entakhab_hasab_asli, no kind of its own set by the
+    ' voucher window): the chart's accounts are listed, and the one chosen becomes the line's account.
+    <Fact>
+    Public Sub LinesAccountIsPickedWithF1()
+        Dim main = MainWindow()
+        SeedChart()
+        Dim line As DataTable = Nothing
+        Try
+            Dim seen = Working(Item(main, "سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
+                               Sub(f)
+                                   Click(Item(f, "NewToolStripButton"))
+                                   Ctl(Of Control)(f, "TextBox3").Text = "پرداخت بدهی"
+                                   Raise(Ctl(Of Control)(f, "TextBox3"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   grid.CurrentCell = grid.Rows(0).Cells(1)
+                                   Working(New Action(Sub() Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli", Sub(p) Picking(p, "301001"))
+                                   ' The unsaved voucher goes when its window closes: its line is read while it shows.
+                                   line = Query("select code_h,code_g,code_k,code_m from sanad2 where salmali=@y and code_s=@s and code_dy='0' and r=1", args:={"@y", Year, "@s", Val(Ctl(Of Control)(f, "TextBox1").Text)})
+                               End Sub)
+            Assert.True(line IsNot Nothing AndAlso line.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"301001", "3", "1", "1"}, line.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+        Finally
+            Leave(main)
+        End Try
+    End Sub
+
     ' A cell typed as a person does: the cell is entered, edited and left.
     Private Sub Typing(grid As DataGridView, row As Integer, cell As Integer, text As String)
         grid.CurrentCell = grid.Rows(row).Cells(cell)
