@@ -346,7 +346,8 @@ Public Class JobTests
     ' --- budget ---
 
     ' "بودجه مصوب عمران" writes, for each registered village, its development items with the
-    ' proposed and approved amounts into a workbook in the chosen folder.
+    ' proposed and approved amounts into a workbook in the chosen folder; "بودجه مصوب درآمد" writes
+    ' the year's revenue items with theirs into one named after the company the sign-in chose.
     <Fact>
     Public Sub ApprovedDevelopmentBudgetGoesToAWorkbookPerVillage()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "calriro-export-" & Guid.NewGuid().ToString("N"))
@@ -379,10 +380,22 @@ Public Class JobTests
             Assert.True(IO.File.Exists(file), String.Join(" / ", seen) & ": " & String.Join(", ", Directory.GetFiles(dir)))
             Dim sheet As Object = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(file).Sheets(1)
             Assert.Equal({"80301001", "آسفالت معابر", "0", "0", "1500000", "2000000"}, Enumerable.Range(1, 6).Select(Function(c) CStr(sheet.Cells(3, c).Text).Trim()).ToArray())
+
+            Exec("insert into tafsili_hasab2 (salmali,code_g,code_k,code_m,code_t,code_t2,name_t2,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,9,1,1,N'عوارض آزمون','7010900100001','0','0','0','0','0')", args:={"@y", Year})
+            Exec("insert into budje_pishnahadi_daramad (salmali,code_g,code_k,code_m,code_t,code_t2,mab_boje_p,mab_boje_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,9,1,1,3000000,2500000,'0','0','0','0','0')", args:={"@y", Year})
+            timer.Start()
+            Ctl(Of Button)(f, "Button2").PerformClick()
+            timer.Stop()
+            file = Path.Combine(dir, "شهرداری آزمون - بودجه مصوب درآمد روستایی سال " & Sal & ".xlsx")
+            Assert.True(IO.File.Exists(file), String.Join(" / ", seen) & ": " & String.Join(", ", Directory.GetFiles(dir)))
+            sheet = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(file).Sheets(1)
+            Dim line = Enumerable.Range(3, 20).First(Function(r) CStr(sheet.Cells(r, 1).Text).Trim() = "7010900100001")
+            Assert.Equal({"عوارض آزمون", "3000000", "2500000"}, {2, 8, 9}.Select(Function(c) CStr(sheet.Cells(line, c).Text).Trim()).ToArray())
         Finally
             timer.Stop()
             f.Close()
             Exec("delete from dehyari where code_dy='T9'; delete from sal_mali where code_dy='T9'; delete from tafsili_hasab where code_dy='T9'; delete from budje_pishnahadi_hazineomrani_manabetamin where code_dy='T9'")
+            Exec("delete from tafsili_hasab2 where code_h='7010900100001'; delete from budje_pishnahadi_daramad where code_g=7 and code_k=1 and code_m=9 and code_dy='0'")
             Directory.Delete(dir, True)
         End Try
     End Sub

@@ -52,6 +52,9 @@ Module SignedIn
         set_data.code = "1"
         set_data.ramz = Encrypt.EncryptText("1", "alid")
         set_data.name_karbar = "کاربر : test"
+        ' The company chosen (Frm_EP_Company1 puts its name in the status bar), which the entry hands on.
+        Fensaro.set_data.name_shercat = "شهرداری آزمون"
+        set_data.name_shercat = Fensaro.set_data.name_shercat
         set_data.code_a = "0" : set_data.code_sh = "0" : set_data.code_b = "0" : set_data.code_da = "0" : set_data.code_dy = "0"
         set_data.id_salmali = Year
         set_data.salmali = Sal
