@@ -613,7 +613,9 @@ CREATE TABLE [dbo].[daramad1] (
     [code_gv_daramad] int NULL,
     [code_zv_daramad] int NULL,
     [code_hd] char(20) NULL,
-    [falag] char(1) NULL
+    [falag] char(1) NULL,
+    [date] char(10) NULL,
+    [sharh] nvarchar(500) NULL
 )
 GO
 
@@ -6491,9 +6493,15 @@ SELECT b.*,
 FROM dbo.[d_erja_name] AS b
 GO
 
+-- Income slips (daramad1) with their slip lines (daramad2) and the bank account each line is paid
+-- into (code_h_h_a), as the revenue review lists them and its voucher reads them by slip number.
 CREATE VIEW [dbo].[daramad_show] AS
-SELECT b.*
+SELECT b.*, l.r, l.sh_chek, l.mablag_chek, l.id, l.shomare_parvand, l.code_g_h_a, l.code_k_h_a, l.code_m_h_a, l.code_t_h_a, l.code_t2_h_a,
+       l.code_gv_h_a, l.code_zv_h_a, h.code_h AS code_h_h_a, CAST(NULL AS nvarchar(200)) AS saheb_chek
 FROM dbo.[daramad1] AS b
+     LEFT OUTER JOIN dbo.daramad2 AS l ON l.salmali = b.salmali AND l.code_d = b.code_d AND l.code_a = b.code_a AND l.code_sh = b.code_sh AND l.code_b = b.code_b AND l.code_da = b.code_da AND l.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.salmali = l.salmali AND h.code_g = l.code_g_h_a AND h.code_k = l.code_k_h_a AND h.code_m = l.code_m_h_a AND h.code_t = l.code_t_h_a
+        AND h.code_t2 = l.code_t2_h_a AND h.code_a = l.code_a AND h.code_sh = l.code_sh AND h.code_b = l.code_b AND h.code_da = l.code_da AND h.code_dy = l.code_dy
 GO
 
 CREATE VIEW [dbo].[daryaft1_show] AS
@@ -6561,17 +6569,20 @@ SELECT b.*,
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
+-- Deposit slips (Fish) with the code and name of the bank account they are paid into (code_hb,
+-- name_hb) and of the revenue account of their first share (FishDaramad: code_hd, name_hd), as
+-- Form_Kh_Fish shows them and the revenue review's voucher reads them.
 CREATE VIEW [dbo].[FishShow] AS
-SELECT b.*,
-       CAST(NULL AS int) AS [code_gb],
-       CAST(NULL AS nvarchar(50)) AS [code_hb],
-       CAST(NULL AS int) AS [code_kb],
-       CAST(NULL AS int) AS [code_mb],
-       CAST(NULL AS int) AS [code_t2b],
-       CAST(NULL AS int) AS [code_tb],
-       CAST(NULL AS nvarchar(50)) AS [MablageFish],
-       CAST(NULL AS nvarchar(50)) AS [ShomareFish]
+SELECT b.*, h.code_h AS code_hb, h.name_m AS name_hb,
+       (SELECT TOP (1) c.code_h FROM dbo.FishDaramad AS f JOIN dbo.code_hasab AS c ON c.salmali = f.salmali AND c.code_g = f.code_g_daramad AND c.code_k = f.code_k_daramad
+           AND c.code_m = f.code_m_daramad AND c.code_t = f.code_t_daramad AND c.code_t2 = f.code_t2_daramad AND c.code_a = f.code_a AND c.code_sh = f.code_sh AND c.code_b = f.code_b AND c.code_da = f.code_da AND c.code_dy = f.code_dy
+        WHERE f.id = b.id AND f.salmali = b.salmali AND f.code_a = b.code_a AND f.code_sh = b.code_sh AND f.code_b = b.code_b AND f.code_da = b.code_da AND f.code_dy = b.code_dy) AS code_hd,
+       (SELECT TOP (1) c.name_m FROM dbo.FishDaramad AS f JOIN dbo.code_hasab AS c ON c.salmali = f.salmali AND c.code_g = f.code_g_daramad AND c.code_k = f.code_k_daramad
+           AND c.code_m = f.code_m_daramad AND c.code_t = f.code_t_daramad AND c.code_t2 = f.code_t2_daramad AND c.code_a = f.code_a AND c.code_sh = f.code_sh AND c.code_b = f.code_b AND c.code_da = f.code_da AND c.code_dy = f.code_dy
+        WHERE f.id = b.id AND f.salmali = b.salmali AND f.code_a = b.code_a AND f.code_sh = b.code_sh AND f.code_b = b.code_b AND f.code_da = b.code_da AND f.code_dy = b.code_dy) AS name_hd
 FROM dbo.[Fish] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.salmali = b.salmali AND h.code_g = b.code_gb AND h.code_k = b.code_kb AND h.code_m = b.code_mb AND h.code_t = b.code_tb
+        AND h.code_t2 = b.code_t2b AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[goroh_hasab_a] AS

@@ -23,10 +23,10 @@ Partial Public Class Form_Kh_Daramad1
     End Sub
 
     ''' <summary>
-    ''' A slip with cheques but no voucher (t4) is not left unsaved.
+    ''' A slip with cheques, neither saved nor with a voucher (t4), is not left unsaved.
     ''' </summary>
     Private Sub Form_Kh_Daramad1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Trim(t4.Text) <> "" Or Trim(t1.Text) = "" Or Val(Replace(t16.Text, ",", "")) = 0 Then Exit Sub
+        If Trim(t4.Text) <> "" Or Trim(t1.Text) = "" Or Val(Replace(t16.Text, ",", "")) = 0 Or Not SaveToolStripButton.Enabled Then Exit Sub
         Pmsgbox.ShowMessage(1, "فرم شماره " & t1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         e.Cancel = True
     End Sub
@@ -39,10 +39,11 @@ Partial Public Class Form_Kh_Daramad1
     End Sub
 
     ''' <summary>
-    ''' Esc closes, F2 new slip, F5 delete, F6 print (format 2), F7 print.
+    ''' Esc closes, F2 new slip, F4 save, F5 delete, F6 print (format 2), F7 print.
     ''' </summary>
     Private Sub Form_Kh_Daramad1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Close()
+        If e.KeyCode = Keys.F4 Then sabt()
         If e.KeyCode = Keys.F2 AndAlso NewToolStripButton.Enabled Then reset()
         If e.KeyCode = Keys.F5 Then delelet()
         If e.KeyCode = Keys.F6 AndAlso ToolStripButton4.Enabled Then
@@ -97,6 +98,8 @@ Partial Public Class Form_Kh_Daramad1
                 If dt.Rows.Count > 0 Then
                     Dim r As DataRow = dt.Rows(0)
                     t4.Text = Trim(r("Sanad").ToString)
+                    If Trim(r("date").ToString) <> "" Then t2.Text = Trim(r("date").ToString)
+                    t15.Text = Trim(r("sharh").ToString)
                     code_g_daryaftkonande = Val(r("code_g_daryaftkonande").ToString)
                     code_k_daryaftkonande = Val(r("code_k_daryaftkonande").ToString)
                     code_m_daryaftkonande = Val(r("code_m_daryaftkonande").ToString)

@@ -55,6 +55,48 @@ Partial Public Class Form_Kh_Daramad1
     End Sub
 
     ''' <summary>
+    ''' Save (F4), as the twins' sabt without their voucher dialog (the slip's voucher is issued from
+    ''' the revenue review, Form_Kh_moro_Daramad1, which gives it t4): refused once the year's books
+    ''' are closed or with no valid date; writes the slip's header (made first when it is new) with
+    ''' its date (t2) and narration (t15), and turns Save off and its reversal on.
+    ''' </summary>
+    Private Sub sabt()
+        If Not SaveToolStripButton.Enabled Then Exit Sub
+        Dim closed As New SqlCommand("select top(1) noe from sanad where (noe='1' or noe='2') and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        AddFormParameters(closed, "")
+        If closed.ExecuteScalar() IsNot Nothing Then
+            Pmsgbox.ShowMessage(1, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        If Not IsDate(shamsi_to_miliadi.tabdil(t2.Text)) Then
+            Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            t2.Focus()
+            Exit Sub
+        End If
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        ' Numbering a new slip reloads it (t1_TextChanged), so the typed date and narration are kept first.
+        Dim d As String = Trim(t2.Text), sharh As String = Trim(t15.Text)
+        insert()
+        Dim cmd As New SqlCommand("update daramad1 set [date]=@date, sharh=@sharh where " & DaramadKeys, ClsFunction.setcon())
+        AddFormParameters(cmd, CStr(Val(t1.Text)))
+        cmd.Parameters.AddWithValue("@date", d)
+        cmd.Parameters.AddWithValue("@sharh", sharh)
+        cmd.ExecuteNonQuery()
+        t2.Text = d
+        t15.Text = sharh
+        SaveToolStripButton.Enabled = False
+        ToolStripButton3.Enabled = True
+        ToolStripButton1.Enabled = False
+    End Sub
+
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+        sabt()
+    End Sub
+
+    ''' <summary>
     ''' Reloads the lines of slip t1 from daramad2, renumbers them 1..n in r order, binds them
     ''' and shows their total in t16.
     ''' </summary>

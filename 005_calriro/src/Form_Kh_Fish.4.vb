@@ -94,7 +94,14 @@ Partial Public Class Form_Kh_Fish
         End If
     End Sub
 
+    ' The slip number last loaded. Mono raises a ToolStripTextBox's TextChanged twice, first with the
+    ' text it had: loading that again would clear the slip (the amount and its last accepted value,
+    ' TMab.Tag, whose change then removes the slip's revenue shares).
+    Private TIdShown As String
+
     Private Sub TId_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TId.TextChanged
+        If TId.Text = TIdShown Then Exit Sub
+        TIdShown = TId.Text
         Dim dt As New DataTable
 
 
