@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class Tarazname
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "sod"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "Tarazname.rpt"
