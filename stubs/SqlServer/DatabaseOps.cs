@@ -259,15 +259,16 @@ public sealed partial class Engine
         if (o.Kind != ObjKind.Table) throw new SqlError(208, 16, $"Invalid object name '{ObjText(ib.To)}'.");
         var cols = ib.ColumnDefinitions.Select(c => c.Column.ColumnIdentifier.Value).ToList();
         bool keep = true; // SqlBulkCopy itself leaves the identity column out unless KeepIdentity is set
-        PendingBulk = (o.Table, cols, keep, ib.Options.Any(x => x.OptionKind == BulkInsertOptionKind.FireTriggers));
+        PendingBulk = (o.Table, cols, keep, ib.Options.Any(x => x.OptionKind == BulkInsertOptionKind.FireTriggers), ib.Options.Any(x => x.OptionKind == BulkInsertOptionKind.KeepNulls));
         Done(0, 0, false);
     }
 
-    /// <summary>Reads the bulk-load stream (COLMETADATA, ROW..., DONE) and inserts the rows.</summary>
+    /// <summary>Reads the bulk-load stream (COLMETADATA, ROW..., DONE) and inserts the rows; a NULL
+    /// sent for a column with a default takes the default unless KEEP_NULLS is set, as on SQL Server.</summary>
     public long BulkLoad(byte[] body)
     {
         if (PendingBulk == null) throw new SqlError(4804, 16, "While reading current row from host, a premature end-of-message was encountered--an incoming ROW or NBC token was not properly terminated.");
-        var (t, names, keep, fire) = PendingBulk.Value;
+        var (t, names, keep, fire, keepNulls) = PendingBulk.Value;
         PendingBulk = null;
         var r = new BodyReader(body);
         var types = new List<BodyReader.WireType>();
@@ -298,7 +299,7 @@ public sealed partial class Engine
                     defs = colNames.Select((cn, i) => t.Col(i < names.Count ? names[i] : cn) ?? t.Col(cn)).ToList();
                     var used = defs.Where(d => d != null && (keep || !d.Name.Equals(t.IdentityCol, StringComparison.OrdinalIgnoreCase))).ToList();
                     ins = Conn.CreateCommand();
-                    ins.CommandText = $"INSERT INTO {t.Schema}.{Q(t.Name)} ({string.Join(", ", used.Select(d => Q(d.Name)))}) VALUES ({string.Join(", ", used.Select((_, i) => "@b" + i))})";
+                    ins.CommandText = $"INSERT INTO {t.Schema}.{Q(t.Name)} ({string.Join(", ", used.Select(d => Q(d.Name)))}) VALUES ({string.Join(", ", used.Select((d, i) => keepNulls || d.Default == null ? "@b" + i : $"coalesce(@b{i}, {d.Default})"))})";
                 }
                 else if (tok == 0xD1)
                 {

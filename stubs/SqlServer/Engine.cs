@@ -35,7 +35,7 @@ public sealed partial class Engine : IDisposable
     public TokenWriter W;
     public bool InProc;
     string curText = "";
-    public (TableInfo table, List<string> cols, bool keepIdentity, bool fireTriggers)? PendingBulk;
+    public (TableInfo table, List<string> cols, bool keepIdentity, bool fireTriggers, bool keepNulls)? PendingBulk;
     int depth;
 
     public Engine(Server srv, int spid) { Srv = srv; Spid = spid; }

@@ -310,8 +310,8 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>
-    /// The refuse levy (150000 a year) run over a year for two residents chosen in the people
-    /// window (double-click), stored and computed (J11), once.
+    /// The refuse levy (150000 a year) run over a year for the two residents the people window
+    /// lists, all chosen at once (its bulk copy), stored and computed (J11), once.
     /// </summary>
     static void GroupRun(Frm_main1 main)
     {
@@ -324,11 +324,7 @@ public partial class JobTests
         Type(form, "TAzDate", "1403/01/01");
         Type(form, "TTaDate", "1403/12/29");
         Type(form, "TMohlat", "30");
-        InDialog(() => Click(form, "BSelect"), ashkhas =>
-        {
-            DoubleClickRow(ashkhas, "Dg", 0);
-            DoubleClickRow(ashkhas, "Dg", 0);
-        });
+        InDialog(() => Click(form, "BSelect"), ashkhas => Click(ashkhas, "BAllForward"));
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
         var list = Field<Janus.Windows.GridEX.GridEX>(form, "DgList");
         list.Row = list.RowCount - 1;
@@ -336,12 +332,12 @@ public partial class JobTests
         Click(form, "MohasebeButton");
     }
 
-    // J11: a group run of the refuse levy for two residents.
+    // J11: a group run of the refuse levy for the village's three residents.
     [Fact]
     public void GroupLevyRunBillsEveryResident()
     {
         InMain(GroupRun);
-        Assert.Equal(new[] { "1 1 150000", "2 1 150000" },
+        Assert.Equal(new[] { "1 1 150000", "1 2 150000", "2 1 150000" },
             Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
     }
 }
