@@ -93,10 +93,12 @@ namespace Bravara
             return dt;
         }
 
-        /// <summary>The number at the start of the text, as VB's Val reads it ("1,200" gives 1; "" gives 0).</summary>
+        /// <summary>The number at the start of the text, as VB's Val reads it once the thousands
+        /// separators of the amount boxes are taken out ("1,200" gives 1200; "" gives 0): the forms
+        /// read their amount boxes (TypeAll Money, Pool, ...), which show "20,000", through it.</summary>
         public static double Val(object text)
         {
-            return Microsoft.VisualBasic.Conversion.Val(Convert.ToString(text) ?? "");
+            return Microsoft.VisualBasic.Conversion.Val((Convert.ToString(text) ?? "").Replace(",", ""));
         }
 
         /// <summary>Text with Arabic yeh and kaf written as the Persian letters.</summary>

@@ -5,6 +5,17 @@ Partial Public Class Form_Tanzimat1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Opens with the unit's saved settings (samat, the send options) and, where the caller set Tag
+    ''' (Bravara's settings: -2 the signatories, 1 value-added tax), on that tab.
+    ''' </summary>
+    Private Sub Form_Tanzimat1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Encryptor = New Encrypt
+        db_m_show()
+        If Val(Tag & "") = -2 Then TabControl1.SelectedTab = TabItem2
+        If Val(Tag & "") = 1 Then TabControl1.SelectedTab = TabItem7
+    End Sub
+
+    ''' <summary>
     ''' Fills the option controls from the current unit's samat row and the send options from the
     ''' system shercat row: the values the controls' own handlers write there.
     ''' </summary>

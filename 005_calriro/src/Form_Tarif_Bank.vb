@@ -74,7 +74,12 @@ Public Class Form_Tarif_Bank
     End Sub
 
     Private Sub te2_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles te2.KeyDown
-        If e.KeyCode = Keys.F1 Then Form_entakhab_bank1.ShowDialog()
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        code_bank = Nothing
+        Form_entakhab_bank1.ShowDialog()
+        ' The picker fills calriro's own bank form; Bravara's settings open a form of their own,
+        ' which takes the bank the picker keeps (code_bank, name_bank).
+        If Val(code_bank & "") > 0 Then te2.Text = name_bank : code_b = code_bank
     End Sub
 
     Private Sub ButtonX2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX2.Click

@@ -10,7 +10,7 @@ using static Session;
 /// <summary>
 /// The company as calriro's village and year forms leave it: one registered village (Sabt), which
 /// Fensaro's village button opens Bravara on, and a second village, each with its fiscal year for
-/// this Shamsi year.
+/// this Shamsi year; the first village has next year's too.
 /// </summary>
 public class RegisteredVillage
 {
@@ -19,14 +19,16 @@ public class RegisteredVillage
     public RegisteredVillage()
     {
         string year = ClsFunction.MiladiToShamsi(DateTime.Now.Year + "", DateTime.Now.Month + "", DateTime.Now.Day + "").Substring(0, 4);
+        string next = (int.Parse(year) + 1).ToString();
         if (Sql("select * from dehyari where code_dy='01'").Rows.Count > 0) return;
         Sql("insert into astan (code_a,name_a) values ('01',N'آذربایجان شرقی'); insert into shahrastan (code_a,code_sh,name_sh) values ('01','01',N'تبریز');" +
             "insert into bakhsh (code_a,code_sh,code_b,name_b) values ('01','01','01',N'مرکزی'); insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('01','01','01','01',N'آجی چای');" +
             "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt,Groh) values ('01','01','01','01','01',N'دهیاری آزمون',1,'0');" +
             "insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt,Groh) values ('01','01','01','01','02',N'دهیاری دوم',0,'0');" +
             "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','01');" +
-            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','02')",
-            year, year + "/01/01", year + "/12/29");
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (1,@p0,@p1,@p2,'01','01','01','01','02');" +
+            "insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (2,@p3,@p4,@p5,'01','01','01','01','01')",
+            year, year + "/01/01", year + "/12/29", next, next + "/01/01", next + "/12/29");
     }
 }
 
@@ -536,27 +538,36 @@ public partial class JobTests
         Click(picker, button);
     }
 
+    /// <summary>
+    /// The individual levy window (ribbon) on the fence levy, picked from the levy list; the fence
+    /// levy of two residents, each by the length of their fence (J12), once.
+    /// </summary>
+    static Frm_AR_MohasebeFardi FenceLevies(Frm_main1 main)
+    {
+        People(main);
+        Levies(main);
+        Coefficients(main);
+        Command(main, "buttonCommand57");
+        var form = Tab<Frm_AR_MohasebeFardi>(main);
+        bool done = Sql("select * from Table_AR_MohasebeFardi where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0;
+        foreach (var (name, length) in done ? new[] { ("", "") } : new[] { ("حسن", "120"), ("زهرا", "80") })
+        {
+            InDialog(() => Click(form, "buttonX2"), picker => Pick(picker, "Dg", 1, "عوارض حصار کشی و دیوار کشی", "ApplyButton"));
+            if (done) break;
+            InDialog(() => Invoke(Field<Control>(form, "TNameShakhash"), "OnKeyDown", new KeyEventArgs(Keys.F1)),
+                picker => Pick(picker, "Dg", 2, name, "ToolStripButton1"));
+            Type(form, "TL", length);
+            Click(form, "BtnMohasebe");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+        }
+        return form;
+    }
+
     // J12: the fence levy of two residents, each by the length of their fence (L * B * 100, B = 5).
     [Fact]
     public void IndividualFenceLevyFollowsTheLengthEntered()
     {
-        InMain(main =>
-        {
-            People(main);
-            Levies(main);
-            Coefficients(main);
-            Command(main, "buttonCommand57");
-            var form = Tab<Frm_AR_MohasebeFardi>(main);
-            foreach (var (name, length) in new[] { ("حسن", "120"), ("زهرا", "80") })
-            {
-                InDialog(() => Click(form, "buttonX2"), picker => Pick(picker, "Dg", 1, "عوارض حصار کشی و دیوار کشی", "ApplyButton"));
-                InDialog(() => Invoke(Field<Control>(form, "TNameShakhash"), "OnKeyDown", new KeyEventArgs(Keys.F1)),
-                    picker => Pick(picker, "Dg", 2, name, "ToolStripButton1"));
-                Type(form, "TL", length);
-                Click(form, "BtnMohasebe");
-                Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
-            }
-        });
+        InMain(main => FenceLevies(main));
         Assert.Equal(new[] { "2 1 120.00 60000", "1 2 80.00 40000" },
             Rows("select CodeKhanevar, IdShaksh, ToleHesar, Mab from Table_AR_MohasebeFardi where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
@@ -848,5 +859,115 @@ public partial class JobTests
                 Assert.Equal(code + " " + name.Replace("ی", "ي") + " 1", ClsFunction.code_dy + " " + ClsFunction.Name_dy + " " + ClsFunction.IdSalmali);
             }
         });
+    }
+}
+
+public partial class JobTests
+{
+    // J1: the year button of the ribbon opens the village's fiscal years; the year chosen there is the
+    // one the registers work on, and the ribbon shows it: next year, then this year again.
+    [Fact]
+    public void FiscalYearIsChosenFromTheYearList()
+    {
+        InMain(main =>
+        {
+            foreach (var (row, id) in new[] { (1, "2"), (0, "1") })
+            {
+                string name = Sql("select name from sal_mali where code=@p0 and code_dy='01'", id).Rows[0][0].ToString().Trim();
+                InDialog(() => Command(main, "buttonCommand1"), years =>
+                {
+                    var grid = Field<DataGridView>(years, "DataGridView1");
+                    grid.CurrentCell = grid.Rows[row].Cells[1];
+                    Click(years, "ToolStripButton10");
+                });
+                Assert.Equal(id + " سال مالی :" + name, ClsFunction.IdSalmali + " " + ClsFunction.NameSalmali);
+                Assert.Equal(ClsFunction.NameSalmali, Field<Janus.Windows.Ribbon.LabelCommand>(main, "labelCommand7").Text);
+            }
+        });
+    }
+}
+
+public partial class JobTests
+{
+    // J13: two receipts of a resident's fence levy (his levy picked in the levy's list, its receipts
+    // button), each paid into the village's bank account, which the ribbon's bank settings define
+    // (a bank, then its account with the bank picked by F1); the receipts list shows both.
+    [Fact]
+    public void LevyReceiptsAreRecordedIntoTheVillagesAccount()
+    {
+        InMain(main =>
+        {
+            InDialog(() => Command(main, "buttonCommand58"), bank =>
+            {
+                Type(bank, "te1", "بانک ملی");
+                Click(bank, "ButtonX1");
+                InDialog(() => Invoke(Field<Control>(bank, "te2"), "OnKeyDown", new KeyEventArgs(Keys.F1)), banks =>
+                {
+                    var grid = Field<DataGridView>(banks, "DataGridView1");
+                    grid.CurrentCell = grid.Rows[0].Cells[0];
+                    Click(banks, "ToolStripButton1");
+                });
+                Type(bank, "te3", "0101234567");
+                Assert.Empty(Answering(DialogResult.OK, () => Click(bank, "ButtonX2")));
+            });
+            var form = FenceLevies(main);
+            var levies = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+            levies.Row = 0;
+            Invoke(levies, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+            Form receipts = null;
+            InDialog(() => Click(form, "toolStripButton3"), f =>
+            {
+                receipts = f;
+                foreach (var (date, amount, slip) in new[] { ("1403/02/01", "20000", "111"), ("1403/03/01", "40000", "222") })
+                {
+                    Type(f, "Tarikh", date);
+                    Type(f, "Mablagh", amount);
+                    InDialog(() => Invoke(Field<Control>(f, "Bank"), "OnKeyDown", new KeyEventArgs(Keys.F1)), picker =>
+                    {
+                        Field<Janus.Windows.GridEX.GridEX>(picker, "DgF1").Row = 0;
+                        Click(picker, "ToolStripButton1");
+                    });
+                    Type(f, "ShomareFish", slip);
+                    Answering(DialogResult.Yes, () => Click(f, "SaveButton"));
+                }
+                DataTable shown = (DataTable)Field<Janus.Windows.GridEX.GridEX>(f, "DgF1").DataSource;
+                Assert.Equal(new[] { "1403/02/01 20000 111 بانک ملی - 0101234567", "1403/03/01 40000 222 بانک ملی - 0101234567" },
+                    shown.Rows.Cast<DataRow>().Select(r => r["Tarikh"] + " " + Convert.ToInt64(r["Mablagh"]) + " " + r["ShomareFish"].ToString().Trim() + " " + r["name_k"].ToString().Trim()));
+            });
+        });
+        Assert.Equal(new[] { "1 20000 111", "1 40000 222" },
+            Rows("select IdAvarez, Mablagh, ShomareFish from Table_Avarez_Daryaft where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
+    }
+}
+
+public partial class JobTests
+{
+    // J22: the village's first and second signatories through the ribbon's 'امضاکنندگان', which opens
+    // the settings on their tab; a second opening lists both.
+    [Fact]
+    public void SignatoriesAreSavedAndListedAgain()
+    {
+        string[] listed = null;
+        InMain(main =>
+        {
+            InDialog(() => Command(main, "buttonCommand29"), settings =>
+            {
+                foreach (var (code, role, name) in new[] { ("1", "اول", "علی رضایی"), ("2", "دوم", "حسن کریمی") })
+                {
+                    Type(settings, "t1", code);
+                    Field<ComboBox>(settings, "ComboBox3").Text = role;
+                    Type(settings, "t2", "دهیار");
+                    Type(settings, "t3", name);
+                    Type(settings, "t4", "1403/01/01");
+                    Type(settings, "t5", "1403/12/29");
+                    Answering(DialogResult.Yes, () => Click(settings, "SaveToolStripButton"));
+                }
+            });
+            InDialog(() => Command(main, "buttonCommand29"), settings =>
+                listed = Field<DataGridView>(settings, "DataGridView2").Rows.Cast<DataGridViewRow>().Select(r => r.Cells[1].Value + " " + r.Cells[3].Value).ToArray());
+        });
+        Assert.Equal(new[] { "اول علی رضایی", "دوم حسن کریمی" }, listed);
+        Assert.Equal(new[] { "1 اول 1403/01/01 1403/12/29", "2 دوم 1403/01/01 1403/12/29" },
+            Rows("select code, amzakonade, date_as, date_ta from amzakonadegan where code_dy='01' and code_a='01' order by code"));
     }
 }
