@@ -149,6 +149,10 @@ Public Class Form_entakhab_hasab_asli_vabaste12
     End Sub
 
     Private Sub Form_entakhab_hasab_asli_vabaste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The grid's columns in the order entakab reads them (its layout is not in the source).
+        For Each column As String In {"code_h", "name_h", "name_g", "name_k", "name_m", "name_t", "name_t2", "name_gv", "name_zv", "name_m1", "name_m2", "name_m3", "code_g", "code_k", "code_m", "code_t", "code_t2", "code_goroh", "code_zirgoroh", "code_m1", "code_m2", "code_m3", "code_dy", "code_da"}
+            DataGridView3.RootTable.Columns.Add(column).DataMember = column
+        Next
         db2_show()
 
     End Sub
@@ -226,6 +230,10 @@ Public Class Form_entakhab_hasab_asli_vabaste12
                 set_data.name_v = ""
                 set_data.code_v1 = Val(DataGridView3.CurrentRow.Cells(17).Value.ToString)
                 set_data.code_v2 = Val(DataGridView3.CurrentRow.Cells(18).Value.ToString)
+                ' The linked account's levels, which the callers store beside the account.
+                set_data.code_m1 = Val(DataGridView3.CurrentRow.Cells(19).Value.ToString)
+                set_data.code_m2 = Val(DataGridView3.CurrentRow.Cells(20).Value.ToString)
+                set_data.code_m3 = Val(DataGridView3.CurrentRow.Cells(21).Value.ToString)
                 set_data.code_g = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
                 set_data.code_k = Val(DataGridView3.CurrentRow.Cells(13).Value.ToString)
                 set_data.code_m = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)

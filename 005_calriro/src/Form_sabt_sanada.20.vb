@@ -137,7 +137,8 @@ Partial Public Class Form_sabt_sanada
         adp_kasr.Fill(dt_h3)
         Dim adp_h3 As New SqlDataAdapter(q4, con)
         adp_h3.Fill(dt_h4)
-        con.ChangeDatabase(set_data.databaseName)
+        ' Back to the company database this connection (Fensaro's) was opened on, as the receipts' posting does.
+        con.ChangeDatabase(Fensaro.set_data.databaseName)
 
         If dt_moadel.Rows.Count < 1 Or dt_kasr.Rows.Count < 1 Or dt_h3.Rows.Count < 1 Or dt_h4.Rows.Count < 1 Then
             Me.Close()

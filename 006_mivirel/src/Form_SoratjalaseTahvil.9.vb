@@ -195,7 +195,8 @@ Partial Public Class Form_SoratjalaseTahvil
                 set_data.date_s = TextBox2.Text.Trim
                 set_data.id_salmali = CInt(codesalmali)
                 set_data.date_roze = RTrim(Form_main.data1)
-                set_data.salmali = Mid(RTrim(Form_main.data1), 1, 4)
+                ' The fiscal year's own year (its start's), which the voucher window holds the voucher's date to.
+                set_data.salmali = Val(sal)
                 Dim SabtagmieyeAmval As Boolean = False
 
                 ' dtp must already hold at least one row here, or this line throws.

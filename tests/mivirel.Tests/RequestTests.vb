@@ -110,10 +110,18 @@ Public Class RequestTests
     End Sub
 
     <Fact>
-    Public Sub HandoverIsWrittenWithItsLineFromTheWorkRequestPicker()
+    Public Sub HandoverIsWrittenWithItsWorkRequestLineAndRegistered()
         Records.Base()
         Sql("delete from SoratjalaseTahvil1 where salmali=@p0", CInt(Year))
         Sql("delete from SoratjalaseTahvil2 where salmali=@p0", CInt(Year))
+        ' The year's vouchers in the accounting database: one earlier voucher, whose four accounts
+        ' the account picker lists (the lines of the year's vouchers).
+        Accounts("delete from sanad1 where salmali=@p0", CInt(Year))
+        Accounts("delete from sanad2 where salmali=@p0", CInt(Year))
+        Accounts("insert into sanad1 (salmali, code_s, date_s, sharh, sabt_m, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, '1402/06/01', '', 0, '0', '0', '0', '0', '0')", CInt(Year))
+        For g As Integer = 1 To 4
+            Accounts("insert into sanad2 (salmali, code_s, r, code_h, code_g, code_k, code_m, code_t, code_t2, mab_bad, mab_bas, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, @p2, @p1, 1, 1, 0, 0, 10, 10, '0', '0', '0', '0', '0')", CInt(Year), g, g & "101")
+        Next
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
@@ -139,6 +147,24 @@ Public Class RequestTests
                     Cell(grid, 0, 7, 1)
                     SetText(f, "TextBox2", "1402/07/11")
                     Press(Member(f, "TextBox2"), Keys.Enter)
+                    ' The line's four account sets, each picked with F1 in its column (16 to 19)
+                    ' from the accounting part's account picker.
+                    For c As Integer = 16 To 19
+                        grid.CurrentCell = grid.Rows(0).Cells(c)
+                        Dim code = (c - 15) & "101"
+                        Within(Of calriro.Form_entakhab_hasab_asli_vabaste12)(Sub() Press(grid, Keys.F1),
+                            Sub(p)
+                                ' A double click on the account's row (the list opens on its filter row).
+                                Dim list = CType(Member(p, "DataGridView3"), DataGridView)
+                                Dim row = list.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = code)
+                                Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                GetType(DataGridView).GetMethod("OnCellMouseDown", flags).Invoke(list, {New DataGridViewCellMouseEventArgs(0, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+                                list.CurrentCell = row.Cells(0)
+                                GetType(DataGridView).GetMethod("OnCellDoubleClick", flags).Invoke(list, {New DataGridViewCellEventArgs(0, row.Index)})
+                            End Sub)
+                    Next
+                    ' Save registers the minutes: the voucher window opens and its New button issues a voucher.
+                    Within(Of calriro.Form_sabt_sanada)(Sub() Click(f, "SaveToolStripButton"), Sub(v) Click(v, "NewToolStripButton"))
                 End Sub)
         Finally
             t.Stop()
@@ -147,5 +173,10 @@ Public Class RequestTests
         Assert.Equal(2, CInt(Sql("select tadad from SoratjalaseTahvil2 where salmali=@p0 and code_gKh=1 and rKh=1 and code_k=31", CInt(Year))))
         Assert.Equal(500000, CInt(Sql("select mab_v from SoratjalaseTahvil2 where salmali=@p0 and code_k_m=102 and code_m_m=1 and code_k_t=101 and code_m_t=1", CInt(Year))))
         Assert.Equal(1000000, CInt(Sql("select sum_k from SoratjalaseTahvil1 where salmali=@p0 and date='1402/07/11'", CInt(Year))))
+        ' Registered under voucher 2, dated as the minutes, whose lines debit the first and third
+        ' accounts and credit the second and fourth with the line's 1,000,000.
+        Assert.Equal(2, CInt(Sql("select code_s from SoratjalaseTahvil1 where salmali=@p0 and sabt=1", CInt(Year))))
+        Assert.Equal("1402/07/11", Accounts("select date_s from sanad1 where salmali=@p0 and code_s=2", CInt(Year)).ToString().Trim())
+        Assert.Equal("1101:1000000:0|2101:0:1000000|3101:1000000:0|4101:0:1000000", String.Join("|", From g In {1, 2, 3, 4} Select Accounts("select code_h + ':' + cast(cast(mab_bad as int) as nvarchar(20)) + ':' + cast(cast(mab_bas as int) as nvarchar(20)) from sanad2 where salmali=@p0 and code_s=2 and code_g=@p1 and noe_atf=@p2", CInt(Year), g, "صورت تحویل")))
     End Sub
 End Class

@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' <summary>
 ''' What mivirel holds once its start's licence check has passed: the sign-in form's connection `con`
 ''' open on the warehouse database, as shabake() opens it from setting.ini (this machine), and the start's
-''' upgrade (SetDatabase) run; the company database open in Fensaro.set_data.con. The SQL Server
+''' upgrade (SetDatabase) run; the company database open in Fensaro.set_data.con (databaseName). The SQL Server
 ''' stand-in is the one the test run starts (127.0.0.1, or MIVIREL_TEST_SERVER).
 ''' </summary>
 Module SignedIn
@@ -109,19 +109,30 @@ Module SignedIn
         End If
         If Txt(Voroda, "TextBox3") <> CStr(User) Then SetText(Voroda, "TextBox3", CStr(User))
         Fensaro.set_data.IdKarbar = CStr(User)
+        Fensaro.set_data.databaseName = "FensaroCompany"
         If Fensaro.set_data.con.State <> ConnectionState.Open Then
             Fensaro.set_data.con.ConnectionString = "server=" & Server & "; database=FensaroCompany ;user id = fensaro ; password= "
             Fensaro.set_data.con.Open()
         End If
         ' The fiscal year the main window shows after sign-in.
         mivirel.modPublic.codesalmali = Year
+        mivirel.modPublic.sal = "1402"
         SetText(Main, "TextBox5", Year)
         SetText(Main, "ToolStripTextBox5", "سال مالی :1402")
     End Sub
 
     ''' <summary>Runs parameterised SQL (@p0, @p1, ...) on the warehouse database.</summary>
     Function Sql(text As String, ParamArray values As Object()) As Object
-        Dim cmd As New SqlCommand(text, Voroda.con)
+        Return SqlOn(Voroda.con, text, values)
+    End Function
+
+    ''' <summary>The same on the company (accounting) database, Fensaro.set_data.con.</summary>
+    Function Accounts(text As String, ParamArray values As Object()) As Object
+        Return SqlOn(Fensaro.set_data.con, text, values)
+    End Function
+
+    Private Function SqlOn(con As SqlConnection, text As String, values As Object()) As Object
+        Dim cmd As New SqlCommand(text, con)
         For i As Integer = 0 To values.Length - 1
             cmd.Parameters.AddWithValue("@p" & i, values(i))
         Next
