@@ -48,7 +48,7 @@ CREATE TABLE [dbo].[amzakonadegan] (
     [code_dy] nvarchar(50) NULL,
     [AsKarbar] nvarchar(50) NULL,
     [AsEmza] nvarchar(50) NULL,
-    [amza] nvarchar(50) NULL
+    [amza] image NULL
 )
 GO
 
@@ -107,25 +107,6 @@ CREATE TABLE [dbo].[boje_a] (
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL
-)
-GO
-
-CREATE TABLE [dbo].[boje_kol] (
-    [sum_mande] numeric(18, 0) NULL,
-    [code_t2] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_a] char(10) NULL,
-    [code_t] int NULL,
-    [code_m] int NULL,
-    [code_k] int NULL,
-    [code_g] int NULL,
-    [salmali] int NULL,
-    [code_h] char(20) NULL,
-    [fahal] int NULL,
-    [mab_m] numeric(18, 0) NULL
 )
 GO
 
@@ -300,7 +281,9 @@ CREATE TABLE [dbo].[budje_pishnahadi_hazinejari] (
     [mab_motamem] numeric(18, 0) NULL,
     [tadad_motamem_p] numeric(10, 0) NULL,
     [mab_motamem_p] numeric(18, 0) NULL,
-    [DateSabt] nvarchar(10) NULL
+    [DateSabt] nvarchar(10) NULL,
+    [Mab1] numeric(18, 0) NOT NULL DEFAULT ((0)),
+    [Mab2] numeric(18, 0) NOT NULL DEFAULT ((0))
 )
 GO
 
@@ -630,7 +613,9 @@ CREATE TABLE [dbo].[daramad1] (
     [code_gv_daramad] int NULL,
     [code_zv_daramad] int NULL,
     [code_hd] char(20) NULL,
-    [falag] char(1) NULL
+    [falag] char(1) NULL,
+    [date] char(10) NULL,
+    [sharh] nvarchar(500) NULL
 )
 GO
 
@@ -1231,7 +1216,25 @@ CREATE TABLE [dbo].[H_Table_Parvane] (
     [code_a] nvarchar(50) NULL,
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL
+    [code_da] nvarchar(50) NULL,
+    [noeparvane] nvarchar(50) NULL,
+    [ShParvane] nvarchar(50) NULL,
+    [ZaminId] bigint NULL,
+    [nameMalek] nvarchar(50) NULL,
+    [FamilMalek] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand] nvarchar(50) NULL,
+    [ShShenasnameM] nvarchar(50) NULL,
+    [ShMeli] nvarchar(50) NULL,
+    [nameMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [FamilMalek2] nvarchar(50) NOT NULL DEFAULT (''),
+    [Farzand2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShShenasnameM2] nvarchar(50) NOT NULL DEFAULT (''),
+    [ShMeli2] nvarchar(50) NOT NULL DEFAULT (''),
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''/0.
+    [Ersal] bit NOT NULL DEFAULT ((0)), [ErsalKonande] int NOT NULL DEFAULT ((0)), [ErsalTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [Tayed] bit NOT NULL DEFAULT ((0)), [TayedKonande] int NOT NULL DEFAULT ((0)), [TayedTim] nvarchar(10) NOT NULL DEFAULT (''),
+    [nameVakil2] nvarchar(50) NOT NULL DEFAULT (''), [ShVekalat2] nvarchar(50) NOT NULL DEFAULT (''),
+    [SadreAs2] nvarchar(50) NOT NULL DEFAULT (''), [noeMelkiyat2] nvarchar(50) NOT NULL DEFAULT (''), [FileNmae] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -1264,7 +1267,26 @@ CREATE TABLE [dbo].[H_Table_Parvane4] (
     [code_sh] nvarchar(50) NULL,
     [code_b] nvarchar(50) NULL,
     [code_da] nvarchar(50) NULL,
-    [tttt107] nvarchar(500) NULL
+    [tttt107] nvarchar(500) NULL,
+    -- Not null as DataSetParvane binds them (the permit reports); a permit saved without them holds ''.
+    [TTTT1] nvarchar(50) NOT NULL DEFAULT (''), [TTTT2] nvarchar(50) NOT NULL DEFAULT (''), [TTTT3] nvarchar(50) NOT NULL DEFAULT (''), [TTTT4] nvarchar(50) NOT NULL DEFAULT (''), [TTTT5] nvarchar(50) NOT NULL DEFAULT (''), [TTTT6] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT7] nvarchar(50) NOT NULL DEFAULT (''), [TTTT8] nvarchar(50) NOT NULL DEFAULT (''), [TTTT9] nvarchar(50) NOT NULL DEFAULT (''), [TTTT10] nvarchar(50) NOT NULL DEFAULT (''), [TTTT11] nvarchar(50) NOT NULL DEFAULT (''), [TTTT12] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT13] nvarchar(50) NOT NULL DEFAULT (''), [TTTT14] nvarchar(50) NOT NULL DEFAULT (''), [TTTT15] nvarchar(50) NOT NULL DEFAULT (''), [TTTT16] nvarchar(50) NOT NULL DEFAULT (''), [TTTT17] nvarchar(50) NOT NULL DEFAULT (''), [TTTT18] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT19] nvarchar(50) NOT NULL DEFAULT (''), [TTTT20] nvarchar(50) NOT NULL DEFAULT (''), [TTTT21] nvarchar(50) NOT NULL DEFAULT (''), [TTTT22] nvarchar(50) NOT NULL DEFAULT (''), [TTTT23] nvarchar(50) NOT NULL DEFAULT (''), [TTTT24] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT25] nvarchar(50) NOT NULL DEFAULT (''), [TTTT26] nvarchar(50) NOT NULL DEFAULT (''), [TTTT27] nvarchar(50) NOT NULL DEFAULT (''), [TTTT28] nvarchar(50) NOT NULL DEFAULT (''), [TTTT29] nvarchar(50) NOT NULL DEFAULT (''), [TTTT30] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT31] nvarchar(50) NOT NULL DEFAULT (''), [TTTT32] nvarchar(50) NOT NULL DEFAULT (''), [TTTT33] nvarchar(50) NOT NULL DEFAULT (''), [TTTT34] nvarchar(50) NOT NULL DEFAULT (''), [TTTT35] nvarchar(50) NOT NULL DEFAULT (''), [TTTT36] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT37] nvarchar(50) NOT NULL DEFAULT (''), [TTTT38] nvarchar(50) NOT NULL DEFAULT (''), [TTTT39] nvarchar(50) NOT NULL DEFAULT (''), [TTTT40] nvarchar(50) NOT NULL DEFAULT (''), [TTTT41] nvarchar(50) NOT NULL DEFAULT (''), [TTTT42] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT43] nvarchar(50) NOT NULL DEFAULT (''), [TTTT44] nvarchar(50) NOT NULL DEFAULT (''), [TTTT45] nvarchar(50) NOT NULL DEFAULT (''), [TTTT46] nvarchar(50) NOT NULL DEFAULT (''), [TTTT47] nvarchar(50) NOT NULL DEFAULT (''), [TTTT48] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT49] nvarchar(50) NOT NULL DEFAULT (''), [TTTT50] nvarchar(50) NOT NULL DEFAULT (''), [TTTT51] nvarchar(50) NOT NULL DEFAULT (''), [TTTT52] nvarchar(50) NOT NULL DEFAULT (''), [TTTT53] nvarchar(50) NOT NULL DEFAULT (''), [TTTT54] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT55] nvarchar(50) NOT NULL DEFAULT (''), [TTTT56] nvarchar(50) NOT NULL DEFAULT (''), [TTTT57] nvarchar(50) NOT NULL DEFAULT (''), [TTTT58] nvarchar(50) NOT NULL DEFAULT (''), [TTTT59] nvarchar(50) NOT NULL DEFAULT (''), [TTTT60] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT61] nvarchar(50) NOT NULL DEFAULT (''), [TTTT62] nvarchar(50) NOT NULL DEFAULT (''), [TTTT63] nvarchar(50) NOT NULL DEFAULT (''), [TTTT64] nvarchar(50) NOT NULL DEFAULT (''), [TTTT65] nvarchar(50) NOT NULL DEFAULT (''), [TTTT66] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT67] nvarchar(50) NOT NULL DEFAULT (''), [TTTT68] nvarchar(50) NOT NULL DEFAULT (''), [TTTT69] nvarchar(50) NOT NULL DEFAULT (''), [TTTT70] nvarchar(50) NOT NULL DEFAULT (''), [TTTT71] nvarchar(50) NOT NULL DEFAULT (''), [TTTT72] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT73] nvarchar(50) NOT NULL DEFAULT (''), [TTTT74] nvarchar(50) NOT NULL DEFAULT (''), [TTTT75] nvarchar(50) NOT NULL DEFAULT (''), [TTTT76] nvarchar(50) NOT NULL DEFAULT (''), [TTTT77] nvarchar(50) NOT NULL DEFAULT (''), [TTTT78] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT79] nvarchar(50) NOT NULL DEFAULT (''), [TTTT80] nvarchar(50) NOT NULL DEFAULT (''), [TTTT81] nvarchar(50) NOT NULL DEFAULT (''), [TTTT82] nvarchar(50) NOT NULL DEFAULT (''), [TTTT83] nvarchar(50) NOT NULL DEFAULT (''), [TTTT84] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT85] nvarchar(50) NOT NULL DEFAULT (''), [TTTT86] nvarchar(50) NOT NULL DEFAULT (''), [TTTT87] nvarchar(50) NOT NULL DEFAULT (''), [TTTT88] nvarchar(50) NOT NULL DEFAULT (''), [TTTT89] nvarchar(50) NOT NULL DEFAULT (''), [TTTT90] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT91] nvarchar(50) NOT NULL DEFAULT (''), [TTTT92] nvarchar(50) NOT NULL DEFAULT (''), [TTTT93] nvarchar(50) NOT NULL DEFAULT (''), [TTTT94] nvarchar(50) NOT NULL DEFAULT (''), [TTTT95] nvarchar(50) NOT NULL DEFAULT (''), [TTTT96] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT97] nvarchar(50) NOT NULL DEFAULT (''), [TTTT98] nvarchar(50) NOT NULL DEFAULT (''), [TTTT99] nvarchar(50) NOT NULL DEFAULT (''), [TTTT100] nvarchar(50) NOT NULL DEFAULT (''), [TTTT101] nvarchar(50) NOT NULL DEFAULT (''), [TTTT102] nvarchar(50) NOT NULL DEFAULT (''),
+    [TTTT103] nvarchar(50) NOT NULL DEFAULT (''), [TTTT104] nvarchar(50) NOT NULL DEFAULT (''), [TTTT105] nvarchar(50) NOT NULL DEFAULT (''), [TTTT106] nvarchar(50) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -1305,32 +1327,6 @@ CREATE TABLE [dbo].[H_Table_Parvane7] (
     [code_da] char(10) NULL,
     [ttttttt7] nvarchar(500) NULL,
     [ttttttt42] nvarchar(500) NULL
-)
-GO
-
-CREATE TABLE [dbo].[hasab_kol] (
-    [code_g] int NULL,
-    [code_k] int NULL,
-    [code_m] int NULL,
-    [code_t] int NULL,
-    [code_h] char(20) NULL,
-    [name_h] nvarchar(200) NULL,
-    [salmali] int NULL,
-    [code_t2] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [name] nvarchar(200) NULL,
-    [id] int NULL,
-    [code] numeric(18, 0) NULL,
-    [noe_vabaste] int NULL,
-    [code_hm] nvarchar(50) NULL,
-    [name_m] nvarchar(50) NULL,
-    [code_hk] nvarchar(50) NULL,
-    [name_k] nvarchar(100) NULL,
-    [name_g] nvarchar(200) NULL
 )
 GO
 
@@ -4145,7 +4141,7 @@ CREATE TABLE [dbo].[samat] (
     [formatDarkhastKharid] int NULL DEFAULT ((0)),
     [copysharhkoliSoratrize] bit NULL DEFAULT ((0)),
     [NoeTayedChek] int NULL DEFAULT ((0)),
-    [NMVariz] nvarchar(50) NULL,
+    [NMVariz] nvarchar(50) NULL DEFAULT ((0)),
     [SabtSanadN] int NULL DEFAULT ((0)),
     [copyradifchek] bit NULL DEFAULT ((0)),
     [AdamSabtSanadBaKhali] int NULL DEFAULT ((0)),
@@ -4853,12 +4849,12 @@ CREATE TABLE [dbo].[Table_AR_Am_Arse_Darsad_Zarib] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Am_Ayan] (
+    [id] int NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [DateSodur] nvarchar(10) NULL,
     [DateEjra] nvarchar(10) NULL,
     [DateEtebar] nvarchar(10) NULL,
-    [id] int NULL,
     [code_dy] nvarchar(50) NULL,
     [flag] bit NULL,
     [Khosusiat] int NULL
@@ -4877,7 +4873,7 @@ CREATE TABLE [dbo].[Table_AR_Am_Ayan_Daftarche] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Avaledore] (
-    [name] nvarchar(200) NULL,
+    [name] int NULL,
     [LastName] int NULL,
     [Avarez] smallint NULL,
     [code_dy] nvarchar(50) NULL,
@@ -4896,6 +4892,8 @@ CREATE TABLE [dbo].[Table_AR_Avaledore] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Blok] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [Shomal] nvarchar(50) NULL,
@@ -4903,8 +4901,6 @@ CREATE TABLE [dbo].[Table_AR_Blok] (
     [Sharg] nvarchar(50) NULL,
     [Gharb] nvarchar(50) NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
     [flag] bit NULL
 )
 GO
@@ -4949,30 +4945,30 @@ CREATE TABLE [dbo].[Table_AR_M_Avarez_nahvemohasebe] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe] (
+    [id] int NULL,
+    [code_dy] nvarchar(50) NULL,
+    [IdSalMali] int NULL,
+    [IdAvarez] numeric(18, 0) NULL,
     [DateMohasebe] nvarchar(10) NULL,
+    [Mohlat] nvarchar(50) NULL,
     [AzDate] nvarchar(10) NULL,
     [TaDate] nvarchar(10) NULL,
-    [code_dy] nvarchar(50) NULL,
-    [id] int NULL,
-    [IdAvarez] numeric(18, 0) NULL,
-    [flag] bit NULL,
-    [Mohlat] nvarchar(50) NULL,
     [Message] nvarchar(50) NULL,
-    [IdSalMali] int NULL
+    [flag] bit NULL
 )
 GO
 
 CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
-    [MablaghAvarez] numeric(18, 0) NULL,
-    [Moavaghe] nvarchar(50) NULL,
-    [Takhfif] numeric(15, 2) NULL,
-    [BedehiGabli] numeric(18, 0) NULL,
-    [TalabGabli] numeric(18, 0) NULL,
+    [MablaghAvarez] numeric(18, 0) NULL DEFAULT ((0)),
+    [Moavaghe] nvarchar(50) NULL DEFAULT ((0)),
+    [Takhfif] numeric(15, 2) NULL DEFAULT ((0)),
+    [BedehiGabli] numeric(18, 0) NULL DEFAULT ((0)),
+    [TalabGabli] numeric(18, 0) NULL DEFAULT ((0)),
     [IdAfrad] int NULL,
     [IdKanevar] int NULL,
     [code_dy] nvarchar(50) NULL,
     [IdMohasebe] int NULL,
-    [id] int IDENTITY(1,1) NOT NULL,
+    [Id] int IDENTITY(1,1) NOT NULL,
     [CodeAmOm] nvarchar(50) NULL,
     [CodeAmKh] nvarchar(50) NULL,
     [CodeZamin] int NULL,
@@ -4988,13 +4984,13 @@ CREATE TABLE [dbo].[Table_AR_Mohasebe_ZirList] (
 GO
 
 CREATE TABLE [dbo].[Table_AR_ZirBlok] (
-    [name] nvarchar(200) NULL,
-    [sharh] nvarchar(500) NULL,
-    [Gheyrefaal] int NULL,
     [id] int NULL,
     [code_dy] nvarchar(50) NULL,
-    [CodeBoluk] nvarchar(50) NULL,
-    [flag] bit NULL
+    [name] nvarchar(200) NULL,
+    [sharh] nvarchar(500) NULL,
+    [Gheyrefaal] nvarchar(50) NULL,
+    [flag] bit NULL,
+    [CodeBoluk] nvarchar(50) NULL
 )
 GO
 
@@ -5012,6 +5008,13 @@ CREATE TABLE [dbo].[Table_Avarez_FormName] (
 )
 GO
 
+-- The forms whose factors a levy formula takes (Frm_AR_M_Avarez_Formol lists them; ClassCreatData adds
+-- form 8 and the factors of forms 3, 5 and 8): land value (P) and the property's fence length (L) and
+-- building area (M).
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (3, N'ارزش معاملاتی اراضی')
+INSERT INTO [dbo].[Table_Avarez_FormName] ([id], [NameForm]) VALUES (5, N'مشخصات ملک')
+GO
+
 CREATE TABLE [dbo].[Table_EP_Tarif] (
     [id] int NULL,
     [FormName] nvarchar(200) NULL,
@@ -5019,16 +5022,68 @@ CREATE TABLE [dbo].[Table_EP_Tarif] (
     [name] nvarchar(200) NULL,
     [sharh] nvarchar(500) NULL,
     [flag] bit NULL,
-    [Gheyrefaal] int NULL
+    [Gheyrefaal] bit NULL
 )
+GO
+
+-- Bravara's coefficient tables and their view, which ClassCreatData ALTERs (code_dy, NoeAvarez, the
+-- view's last shape) before its own CREATE runs, so they stand here before it: Table_ER_ZarayebList as
+-- its CREATE (the upgrade adds Active, then seeds the levy kinds by position), the others as the upgrade
+-- leaves them, with the Flag the coefficient form locks rows by.
+CREATE TABLE [dbo].[Table_ER_ZarayebList] (
+    [Id] smallint NOT NULL PRIMARY KEY,
+    [Noe] smallint NULL,
+    [Name] nvarchar(200) NULL,
+    [Sharh] nvarchar(200) NULL
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_Zarayeb] (
+    [IdZ] smallint NOT NULL,
+    [Id] smallint NOT NULL,
+    [NoeGroh] smallint NULL,
+    [Darsad] decimal(18, 2) NULL,
+    [DateAs] nchar(10) NULL,
+    [DateTa] nchar(10) NULL,
+    [Shath] nvarchar(200) NULL,
+    [code_dy] nvarchar(50) NULL,
+    [NoeAvarez] nvarchar(50) NOT NULL DEFAULT ('0'),
+    [Flag] bit NULL DEFAULT ((0)),
+    PRIMARY KEY ([IdZ], [Id])
+)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListElhagBeRosta] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrashAs] decimal(18, 2) NULL, [TMetrashTa] decimal(18, 2) NULL, [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListGathderakht] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMOhitBAs] decimal(6, 0) NULL, [TMOhitBTa] numeric(6, 0) NULL, [TMabAsle] decimal(15, 0) NULL, [TMabJarime] numeric(15, 0) NULL, [TSharhGderakht] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListhafari] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMabMetr] decimal(12, 0) NULL, [TSharhhafari] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListMashagel] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TZarib] numeric(18, 2) NULL, [TSharhA] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE TABLE [dbo].[Table_ER_ZarayebListTafkikarse] ([IdZ] smallint NOT NULL, [Id] smallint NOT NULL, [Noe] smallint NOT NULL, [TDateAsA] nchar(10) NULL, [TDateTaA] nchar(10) NULL,
+    [TMetrazAs] decimal(6, 0) NULL, [TMetrazTa] numeric(6, 0) NULL, [TDarsadTafkikarse] numeric(3, 2) NULL, [TSharhTafkikarse] nvarchar(200) NULL, [code_dy] nvarchar(50) NULL)
+GO
+
+CREATE VIEW [dbo].[Table_ER_ZarayebShow] AS SELECT dbo.Table_ER_Zarayeb.IdZ, dbo.Table_ER_Zarayeb.Id, dbo.Table_ER_ZarayebList.Noe, dbo.Table_ER_Zarayeb.NoeGroh, dbo.Table_ER_Zarayeb.Darsad,
+    dbo.Table_ER_Zarayeb.DateAs, dbo.Table_ER_Zarayeb.DateTa, dbo.Table_ER_Zarayeb.NoeAvarez, dbo.Table_ER_Zarayeb.code_dy
+FROM dbo.Table_ER_ZarayebList INNER JOIN dbo.Table_ER_Zarayeb ON dbo.Table_ER_ZarayebList.Id = dbo.Table_ER_Zarayeb.IdZ
 GO
 
 -- Bravara's registers that ClassCreatData creates only on a database that never had them (its CREATE
 -- is rejected where the table exists): held here as Bravara's upgrade leaves them (its CREATE, then its
 -- ALTERs), with the further columns its forms write and read (Flag, the row lock each edit form sets;
--- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_Zarayeb, Table_ER_ZarayebList and
--- Table_ER_ZaribTadilSayer are left to ClassCreatData: it seeds them with INSERT ... SELECT by position,
--- which holds only for the columns its CREATE gives them.
+-- KarbariQ, which Frm_AR_Am_Arse_Darsad1 filters on). Table_ER_ZaribTadilSayer is left to
+-- ClassCreatData: it seeds it with INSERT ... SELECT by position, which holds only for the columns its
+-- CREATE gives it.
 CREATE TABLE [dbo].[H_Table_ParvaneForm] (
     [code_dy] nvarchar(50) NOT NULL,
     [NameForm] nvarchar(200) NOT NULL,
@@ -5122,7 +5177,7 @@ CREATE TABLE [dbo].[Table_ER_Adavat] (
     [noe] smallint NULL,
     [flag] bit NULL,
     [Gheyrefaal] nvarchar(50) NULL,
-    [shomare] int NULL,
+    [shomare] nvarchar(50) NULL,
     [DateSakht] nvarchar(10) NULL,
     [name] nvarchar(200) NULL,
     [Sukht] nvarchar(50) NULL,
@@ -5139,7 +5194,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Kh] (
     [LastNameMalek] nvarchar(200) NULL,
     [flag] bit NULL,
     [NoeZamin] nvarchar(50) NULL,
-    [NoeSakhteman] bigint NULL
+    [NoeSakhteman] bigint NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -5153,7 +5209,8 @@ CREATE TABLE [dbo].[Table_ER_Amaken_Om] (
     [MasahatAyanZ] nvarchar(50) NULL,
     [parvaneDarad] int NULL,
     [flag] bit NULL,
-    [NoeZamin] nvarchar(50) NULL
+    [NoeZamin] nvarchar(50) NULL,
+    [Address] nvarchar(500) NULL
 )
 GO
 
@@ -5190,9 +5247,9 @@ CREATE TABLE [dbo].[Table_ER_Khanevar_Afrad] (
     [LastName] nvarchar(200) NULL,
     [NameMadar] nvarchar(200) NULL,
     [VaziatTahol] nvarchar(50) NULL,
-    [Fot] int NULL,
+    [Fot] bit NULL,
     [DateFot] nvarchar(10) NULL,
-    [Sarparast] int NULL,
+    [Sarparast] bit NULL,
     [NameKol] nvarchar(200) NULL,
     [flag] bit NULL DEFAULT ((0))
 )
@@ -5629,17 +5686,6 @@ FROM (SELECT salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k,
       FROM dbo.budje_pishnahadi_hazinejari GROUP BY salmali, code_a, code_sh, code_b, code_da, code_dy, code_g, code_k, code_m, code_t, code_t2) AS b
 GO
 
-CREATE TABLE [dbo].[chap_sanad] (
-    [code_s] int NULL,
-    [salmali] int NULL,
-    [code_a] nvarchar(50) NULL,
-    [code_sh] nvarchar(50) NULL,
-    [code_b] nvarchar(50) NULL,
-    [code_da] nvarchar(50) NULL,
-    [code_dy] nvarchar(50) NULL
-)
-GO
-
 
 CREATE TABLE [dbo].[d_erja_name] (
     [code_erja] nvarchar(50) NULL,
@@ -5745,30 +5791,6 @@ SELECT d.sh_chek, d.sh_jari, d.mablag_chek, d.salmali, d.vaziat, d.code_a, d.cod
        d.id, d.code_d, d.noe_chek, d.shomare_parvand, d.saheb_chek, d.SharhChek
 FROM dbo.daryaft2 AS d
 WHERE d.mablag_chek > 0
-GO
-
-CREATE TABLE [dbo].[daftar_atabarat] (
-    [code_s] smallint NULL,
-    [r] smallint NULL,
-    [date_s] nvarchar(10) NULL,
-    [sharh_articl] nvarchar(500) NULL,
-    [bodje] numeric(18, 0) NULL,
-    [amalkard] numeric(18, 0) NULL,
-    [mande] numeric(18, 0) NULL,
-    [darsad] numeric(18, 2) NULL,
-    [code_g] smallint NULL,
-    [code_k] smallint NULL,
-    [code_m] smallint NULL,
-    [code_t] smallint NULL,
-    [code_t2] smallint NULL,
-    [sabt_m] bit NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [code_sh] char(10) NULL,
-    [code_b] char(10) NULL,
-    [code_da] char(10) NULL,
-    [code_dy] nvarchar(50) NULL
-)
 GO
 
 CREATE TABLE [dbo].[daryaftmaliprint] (
@@ -5963,19 +5985,9 @@ GO
 CREATE VIEW [dbo].[budje_baravard_eatabarat_jari_show]  AS  SELECT DISTINCT   CASE WHEN budje_baravard_eatabarat_jari_show_edari.salmali IS NOT NULL  THEN budje_baravard_eatabarat_jari_show_edari.salmali ELSE budje_baravard_eatabarat_jari_show_rostaye.salmali END AS salmali,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_a IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_a ELSE budje_baravard_eatabarat_jari_show_rostaye.code_a END AS code_a,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_sh IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_sh ELSE budje_baravard_eatabarat_jari_show_rostaye.code_sh END AS code_sh,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_b IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.code_b ELSE budje_baravard_eatabarat_jari_show_rostaye.code_b END AS code_b,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_da IS NOT NULL      THEN budje_baravard_eatabarat_jari_show_edari.code_da ELSE budje_baravard_eatabarat_jari_show_rostaye.code_da END AS code_da,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_dy IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_dy ELSE budje_baravard_eatabarat_jari_show_rostaye.code_dy END AS code_dy,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_g IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_g ELSE budje_baravard_eatabarat_jari_show_rostaye.code_g END AS code_g,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_m IS NOT NULL    THEN budje_baravard_eatabarat_jari_show_edari.code_m ELSE budje_baravard_eatabarat_jari_show_rostaye.code_m END AS code_m,     CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_t ELSE budje_baravard_eatabarat_jari_show_rostaye.code_t END AS code_t,    CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_hm IS NOT NULL       THEN budje_baravard_eatabarat_jari_show_edari.code_hm ELSE budje_baravard_eatabarat_jari_show_rostaye.code_hm END AS code_hm,   CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_m IS NOT NULL   THEN budje_baravard_eatabarat_jari_show_edari.name_m ELSE budje_baravard_eatabarat_jari_show_rostaye.name_m END AS name_m,      CASE WHEN budje_baravard_eatabarat_jari_show_edari.code_ht IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.code_ht ELSE budje_baravard_eatabarat_jari_show_rostaye.code_ht END AS code_ht,       CASE WHEN budje_baravard_eatabarat_jari_show_edari.name_t IS NOT NULL     THEN budje_baravard_eatabarat_jari_show_edari.name_t ELSE budje_baravard_eatabarat_jari_show_rostaye.name_t END AS name_t, budje_baravard_eatabarat_jari_show_edari.mab_pishnadi_e,       budje_baravard_eatabarat_jari_show_edari.mab_mosavab_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_p_e, budje_baravard_eatabarat_jari_show_edari.mab_motamem_e,     budje_baravard_eatabarat_jari_show_rostaye.mab_pishnadi_r, budje_baravard_eatabarat_jari_show_rostaye.mab_mosavab_r, budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_p_r,        budje_baravard_eatabarat_jari_show_rostaye.mab_motamem_r FROM            budje_baravard_eatabarat_jari_show_edari FULL OUTER JOIN  budje_baravard_eatabarat_jari_show_rostaye ON budje_baravard_eatabarat_jari_show_edari.code_t2 = budje_baravard_eatabarat_jari_show_rostaye.code_t2 AND    budje_baravard_eatabarat_jari_show_edari.code_g = budje_baravard_eatabarat_jari_show_rostaye.code_g AND      budje_baravard_eatabarat_jari_show_edari.code_m = budje_baravard_eatabarat_jari_show_rostaye.code_m AND       budje_baravard_eatabarat_jari_show_edari.code_t = budje_baravard_eatabarat_jari_show_rostaye.code_t AND     budje_baravard_eatabarat_jari_show_edari.salmali = budje_baravard_eatabarat_jari_show_rostaye.salmali AND      budje_baravard_eatabarat_jari_show_edari.code_a = budje_baravard_eatabarat_jari_show_rostaye.code_a AND      budje_baravard_eatabarat_jari_show_edari.code_sh = budje_baravard_eatabarat_jari_show_rostaye.code_sh AND    budje_baravard_eatabarat_jari_show_edari.code_b = budje_baravard_eatabarat_jari_show_rostaye.code_b AND     budje_baravard_eatabarat_jari_show_edari.code_da = budje_baravard_eatabarat_jari_show_rostaye.code_da AND     budje_baravard_eatabarat_jari_show_edari.code_dy = budje_baravard_eatabarat_jari_show_rostaye.code_dy
 GO
 
--- The code ALTERs this view at start once it has added ShMelli; until then
--- those columns read NULL here.
-CREATE VIEW [dbo].[moshakashat_chek_k] AS SELECT        sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.code_hd, hasab_kol.name_h, sanad2.dae_ch, sanad2.mab_bas, sanad2.vagh, sanad2.code_g,     sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_s, sanad2.r, sanad2.salmali, sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da,    sanad2.code_dy, sanad2.code_t2d, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh, zirgroh_vabaste.name_m, sanad2.code_goroh_d, sanad2.code_zirgoroh_d,     sanad2.Telephone, sanad2.Adres, sanad2.shomare, sanad2.ShomareSheba, sanad2.Nazadebank, NULL AS [ShMelli] FROM            sanad2 INNER JOIN   hasab_kol ON sanad2.salmali = hasab_kol.salmali AND sanad2.code_gd = hasab_kol.code_g AND sanad2.code_kd = hasab_kol.code_k AND sanad2.code_md = hasab_kol.code_m AND     sanad2.code_td = hasab_kol.code_t AND sanad2.code_a = hasab_kol.code_a AND sanad2.code_sh = hasab_kol.code_sh AND sanad2.code_b = hasab_kol.code_b AND    sanad2.code_da = hasab_kol.code_da AND sanad2.code_dy = hasab_kol.code_dy AND sanad2.code_t2d = hasab_kol.code_t2 LEFT OUTER JOIN  zirgroh_vabaste ON sanad2.code_zirgoroh_d = zirgroh_vabaste.code_m AND sanad2.code_goroh_d = zirgroh_vabaste.code_groh AND sanad2.code_dy = zirgroh_vabaste.code_dy AND      sanad2.code_da = zirgroh_vabaste.code_da AND sanad2.code_b = zirgroh_vabaste.code_b AND sanad2.code_sh = zirgroh_vabaste.code_sh AND    sanad2.code_a = zirgroh_vabaste.code_a AND sanad2.salmali = zirgroh_vabaste.salmali
-GO
-
 -- The code ALTERs this view at start once it has added PayanKar, refahi; until then
 -- those columns read NULL here.
 CREATE VIEW [dbo].[p_As_Pardakht_Hogog_Mohasebe] AS SELECT        p_As_Pardakht_Hogog.code_p, p_As_Pardakht_Hogog_sarbarg.sal AS sal_jari, p_As_Pardakht_Hogog_sarbarg.mah AS mah_jari,    p_As_Pardakht_Hogog.mabalg_joze + p_As_Pardakht_Hogog.azafekari + p_As_Pardakht_Hogog.mamoriat + p_As_Pardakht_Hogog.jime + p_As_Pardakht_Hogog.eidi + NULL+ NULL AS magdar,     p_As_Pardakht_Hogog_sarbarg.code_a, p_As_Pardakht_Hogog_sarbarg.code_sh, p_As_Pardakht_Hogog_sarbarg.code_b, p_As_Pardakht_Hogog_sarbarg.code_da,    p_As_Pardakht_Hogog_sarbarg.code_dy, p_As_Pardakht_Hogog_sarbarg.code, p_As_Pardakht_Hogog_sarbarg.salmali, p_As_Pardakht_Hogog.mabalg_joze,     p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi FROM            p_As_Pardakht_Hogog INNER JOIN  p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND    p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND      p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND   p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy
-GO
-
--- The code ALTERs this view at start once it has added PayanKar, PayanKarn, azafekarin, bime, eidin, jimen, mabalg_jozen, maliyat, mamoriatn, refahi; until then
--- those columns read NULL here.
-CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, NULL AS [bime] , NULL AS [maliyat], NULL AS [azafekarin], NULL AS [mamoriatn], NULL AS [jimen], NULL AS [eidin],NULL AS [mabalg_jozen], p_etlate_persnel.code_mali,NULL AS [PayanKar],NULL AS [PayanKarn] , NULL AS [refahi]    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
 GO
 
 CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, dbo.p_Ev_Ahkam_Moshakhasat.sanavatsal , dbo.p_Ev_Ahkam_Moshakhasat.sanavatmah, dbo.p_Ev_Ahkam_Moshakhasat.sanavatroz ,dbo.p_Ev_Ahkam_Moshakhasat.Tabage,dbo.p_Ev_Ahkam_Moshakhasat.ChEstekhdamDaem,dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
@@ -6351,6 +6363,41 @@ FROM dbo.tafsili_hasab2 AS t2
         AND t.code_t = t2.code_t AND t.code_a = t2.code_a AND t.code_sh = t2.code_sh AND t.code_b = t2.code_b AND t.code_da = t2.code_da AND t.code_dy = t2.code_dy
 GO
 
+-- The year's budget lines (boje) as the budget forms and reports read them: the amount after
+-- amendments (sum_mande = approved + increases - decreases) and the account's name at its level.
+CREATE VIEW [dbo].[boje_kol] AS
+SELECT b.salmali, b.code_g, b.code_k, b.code_m, b.code_t, b.mab_m, b.mab_af, b.mab_ka, b.code_h, b.sabt_b, b.fahal,
+       b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, b.sabt_m, ISNULL(b.code_t2, 0) AS code_t2,
+       CAST(ISNULL(b.mab_m, 0) + ISNULL(b.mab_af, 0) - ISNULL(b.mab_ka, 0) AS numeric(18, 0)) AS sum_mande,
+       (SELECT TOP (1) s.name_h FROM dbo.serch_hasab AS s WHERE s.salmali = b.salmali AND s.code_g = b.code_g AND s.code_k = b.code_k AND s.code_m = b.code_m
+           AND s.code_t = b.code_t AND s.code_t2 = ISNULL(b.code_t2, 0) AND s.code_a = b.code_a AND s.code_sh = b.code_sh AND s.code_b = b.code_b AND s.code_da = b.code_da AND s.code_dy = b.code_dy) AS name_t2
+FROM dbo.boje AS b
+GO
+
+-- Every account of the chart at each level (the voucher lines' code lookup, the account pickers):
+-- its own code and name, its general and subsidiary accounts and group as serch_hasab gives them,
+-- and whether it takes related accounts (noe_vabaste). name, id and code are the warehouse's
+-- account columns (its own database) and stay empty here.
+CREATE VIEW [dbo].[hasab_kol] AS
+SELECT s.code_g, s.code_k, s.code_m, s.code_t, s.code_h, s.name_h, s.salmali, s.code_t2, s.code_a, s.code_sh, s.code_b, s.code_da, s.code_dy,
+       CAST(NULL AS nvarchar(200)) AS name, CAST(NULL AS int) AS id, CAST(NULL AS numeric(18, 0)) AS code,
+       (SELECT TOP (1) c.noe_vabaste FROM dbo.code_hasab AS c WHERE c.salmali = s.salmali AND c.code_g = s.code_g AND c.code_k = s.code_k AND c.code_m = s.code_m
+           AND c.code_t = s.code_t AND c.code_t2 = s.code_t2 AND c.code_a = s.code_a AND c.code_sh = s.code_sh AND c.code_b = s.code_b AND c.code_da = s.code_da AND c.code_dy = s.code_dy) AS noe_vabaste,
+       s.code_hm, s.name_m, s.code_hk, s.name_k, s.name_g
+FROM dbo.serch_hasab AS s
+GO
+
+-- Over hasab_kol, so made after it.
+-- The code ALTERs this view at start once it has added ShMelli; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[moshakashat_chek_k] AS SELECT        sanad2.code_gd, sanad2.code_kd, sanad2.code_md, sanad2.code_td, sanad2.code_hd, hasab_kol.name_h, sanad2.dae_ch, sanad2.mab_bas, sanad2.vagh, sanad2.code_g,     sanad2.code_k, sanad2.code_m, sanad2.code_t, sanad2.code_s, sanad2.r, sanad2.salmali, sanad2.code_a, sanad2.code_sh, sanad2.code_b, sanad2.code_da,    sanad2.code_dy, sanad2.code_t2d, sanad2.code_t2, sanad2.code_goroh, sanad2.code_zirgoroh, zirgroh_vabaste.name_m, sanad2.code_goroh_d, sanad2.code_zirgoroh_d,     sanad2.Telephone, sanad2.Adres, sanad2.shomare, sanad2.ShomareSheba, sanad2.Nazadebank, NULL AS [ShMelli] FROM            sanad2 INNER JOIN   hasab_kol ON sanad2.salmali = hasab_kol.salmali AND sanad2.code_gd = hasab_kol.code_g AND sanad2.code_kd = hasab_kol.code_k AND sanad2.code_md = hasab_kol.code_m AND     sanad2.code_td = hasab_kol.code_t AND sanad2.code_a = hasab_kol.code_a AND sanad2.code_sh = hasab_kol.code_sh AND sanad2.code_b = hasab_kol.code_b AND    sanad2.code_da = hasab_kol.code_da AND sanad2.code_dy = hasab_kol.code_dy AND sanad2.code_t2d = hasab_kol.code_t2 LEFT OUTER JOIN  zirgroh_vabaste ON sanad2.code_zirgoroh_d = zirgroh_vabaste.code_m AND sanad2.code_goroh_d = zirgroh_vabaste.code_groh AND sanad2.code_dy = zirgroh_vabaste.code_dy AND      sanad2.code_da = zirgroh_vabaste.code_da AND sanad2.code_b = zirgroh_vabaste.code_b AND sanad2.code_sh = zirgroh_vabaste.code_sh AND    sanad2.code_a = zirgroh_vabaste.code_a AND sanad2.salmali = zirgroh_vabaste.salmali
+GO
+
+-- The code ALTERs this view at start once it has added PayanKar, PayanKarn, azafekarin, bime, eidin, jimen, mabalg_jozen, maliyat, mamoriatn, refahi; until then
+-- those columns read NULL here.
+CREATE VIEW [dbo].[p_As_Pardakht_Hogog_show] AS SELECT        p_As_Pardakht_Hogog.code, p_As_Pardakht_Hogog.code_p, p_etlate_persnel.name_p, p_etlate_persnel.family_p,     CASE WHEN zirgroh_vabaste.code_m > '0' THEN rtrim(hasab_kol.code_h) + CAST(zirgroh_vabaste.code_groh AS nvarchar(10)) + CAST(zirgroh_vabaste.code_m AS nvarchar(10))    ELSE hasab_kol.code_h END AS code_h, CASE WHEN zirgroh_vabaste.code_m > '0' THEN zirgroh_vabaste.name_m ELSE hasab_kol.name_h END AS name_h, hasab_kol.salmali,   p_sal_mali.shoro, p_sal_mali.payan, p_As_Pardakht_Hogog.mabalg_joze, hasab_kol.code_g, hasab_kol.code_k, hasab_kol.code_m, hasab_kol.code_t,     p_As_Pardakht_Hogog.salmali AS Expr1, p_As_Pardakht_Hogog.azafekari, p_As_Pardakht_Hogog.mamoriat, p_As_Pardakht_Hogog.jime, p_As_Pardakht_Hogog.eidi,    p_As_Pardakht_Hogog_sarbarg.sal, p_As_Pardakht_Hogog_sarbarg.mah, p_As_Pardakht_Hogog_sarbarg.noe_mande, p_As_Pardakht_Hogog_sarbarg.sh_sanad,     p_As_Pardakht_Hogog_sarbarg.flag, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp, hasab_kol.code_t2, p_As_Pardakht_Hogog.code_a,      p_As_Pardakht_Hogog.code_sh, p_As_Pardakht_Hogog.code_b, p_As_Pardakht_Hogog.code_da, p_As_Pardakht_Hogog.code_dy, p_As_Pardakht_Hogog.sepordeBarhogog, NULL AS [bime] , NULL AS [maliyat], NULL AS [azafekarin], NULL AS [mamoriatn], NULL AS [jimen], NULL AS [eidin],NULL AS [mabalg_jozen], p_etlate_persnel.code_mali,NULL AS [PayanKar],NULL AS [PayanKarn] , NULL AS [refahi]    FROM            p_As_Pardakht_Hogog INNER JOIN    p_etlate_persnel ON p_As_Pardakht_Hogog.code_p = p_etlate_persnel.code_p AND p_As_Pardakht_Hogog.code_a = p_etlate_persnel.code_a AND    p_As_Pardakht_Hogog.code_sh = p_etlate_persnel.code_sh AND p_As_Pardakht_Hogog.code_b = p_etlate_persnel.code_b AND   p_As_Pardakht_Hogog.code_da = p_etlate_persnel.code_da AND p_As_Pardakht_Hogog.code_dy = p_etlate_persnel.code_dy INNER JOIN     p_ep_hasab ON p_As_Pardakht_Hogog.code_p = p_ep_hasab.code_p AND p_As_Pardakht_Hogog.code_a = p_ep_hasab.code_a AND     p_As_Pardakht_Hogog.code_sh = p_ep_hasab.code_sh AND p_As_Pardakht_Hogog.code_b = p_ep_hasab.code_b AND p_As_Pardakht_Hogog.code_da = p_ep_hasab.code_da AND     p_As_Pardakht_Hogog.code_dy = p_ep_hasab.code_dy INNER JOIN    hasab_kol ON p_ep_hasab.code_ghp = hasab_kol.code_g AND p_ep_hasab.code_khp = hasab_kol.code_k AND p_ep_hasab.code_mhp = hasab_kol.code_m AND     p_ep_hasab.code_thp = hasab_kol.code_t AND p_As_Pardakht_Hogog.salmali = hasab_kol.salmali AND p_ep_hasab.code_t2hp = hasab_kol.code_t2 AND    p_ep_hasab.code_a = hasab_kol.code_a AND p_ep_hasab.code_sh = hasab_kol.code_sh AND p_ep_hasab.code_b = hasab_kol.code_b AND    p_ep_hasab.code_da = hasab_kol.code_da AND p_ep_hasab.code_dy = hasab_kol.code_dy INNER JOIN    p_sal_mali ON hasab_kol.salmali = p_sal_mali.code AND hasab_kol.code_a = p_sal_mali.code_a AND hasab_kol.code_sh = p_sal_mali.code_sh AND   hasab_kol.code_b = p_sal_mali.code_b AND hasab_kol.code_da = p_sal_mali.code_da AND hasab_kol.code_dy = p_sal_mali.code_dy INNER JOIN     p_As_Pardakht_Hogog_sarbarg ON p_As_Pardakht_Hogog.salmali = p_As_Pardakht_Hogog_sarbarg.salmali AND p_As_Pardakht_Hogog.code = p_As_Pardakht_Hogog_sarbarg.code AND     p_As_Pardakht_Hogog.code_a = p_As_Pardakht_Hogog_sarbarg.code_a AND p_As_Pardakht_Hogog.code_sh = p_As_Pardakht_Hogog_sarbarg.code_sh AND     p_As_Pardakht_Hogog.code_b = p_As_Pardakht_Hogog_sarbarg.code_b AND p_As_Pardakht_Hogog.code_da = p_As_Pardakht_Hogog_sarbarg.code_da AND    p_As_Pardakht_Hogog.code_dy = p_As_Pardakht_Hogog_sarbarg.code_dy LEFT OUTER JOIN     zirgroh_vabaste ON hasab_kol.code_dy = zirgroh_vabaste.code_dy AND hasab_kol.code_da = zirgroh_vabaste.code_da AND hasab_kol.code_b = zirgroh_vabaste.code_b AND       hasab_kol.code_sh = zirgroh_vabaste.code_sh AND hasab_kol.code_a = zirgroh_vabaste.code_a AND hasab_kol.salmali = zirgroh_vabaste.salmali AND    p_ep_hasab.code_V1hp = zirgroh_vabaste.code_groh AND p_ep_hasab.code_V2hp = zirgroh_vabaste.code_m
+GO
+
 -- Revenue and expense budget amounts per account with the account names, one shape for both
 -- (tafrig_bodje_10: approved mab_boje_m, proposed mab_boje_p, amended mab_boje_motamem(_p)).
 -- The company database is one organisation: Id is 0 and the level flags 1.
@@ -6452,9 +6499,15 @@ SELECT b.*,
 FROM dbo.[d_erja_name] AS b
 GO
 
+-- Income slips (daramad1) with their slip lines (daramad2) and the bank account each line is paid
+-- into (code_h_h_a), as the revenue review lists them and its voucher reads them by slip number.
 CREATE VIEW [dbo].[daramad_show] AS
-SELECT b.*
+SELECT b.*, l.r, l.sh_chek, l.mablag_chek, l.id, l.shomare_parvand, l.code_g_h_a, l.code_k_h_a, l.code_m_h_a, l.code_t_h_a, l.code_t2_h_a,
+       l.code_gv_h_a, l.code_zv_h_a, h.code_h AS code_h_h_a, CAST(NULL AS nvarchar(200)) AS saheb_chek
 FROM dbo.[daramad1] AS b
+     LEFT OUTER JOIN dbo.daramad2 AS l ON l.salmali = b.salmali AND l.code_d = b.code_d AND l.code_a = b.code_a AND l.code_sh = b.code_sh AND l.code_b = b.code_b AND l.code_da = b.code_da AND l.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.salmali = l.salmali AND h.code_g = l.code_g_h_a AND h.code_k = l.code_k_h_a AND h.code_m = l.code_m_h_a AND h.code_t = l.code_t_h_a
+        AND h.code_t2 = l.code_t2_h_a AND h.code_a = l.code_a AND h.code_sh = l.code_sh AND h.code_b = l.code_b AND h.code_da = l.code_da AND h.code_dy = l.code_dy
 GO
 
 CREATE VIEW [dbo].[daryaft1_show] AS
@@ -6522,17 +6575,20 @@ SELECT b.*,
 FROM dbo.[ertabat_zirgroh_vabaste] AS b
 GO
 
+-- Deposit slips (Fish) with the code and name of the bank account they are paid into (code_hb,
+-- name_hb) and of the revenue account of their first share (FishDaramad: code_hd, name_hd), as
+-- Form_Kh_Fish shows them and the revenue review's voucher reads them.
 CREATE VIEW [dbo].[FishShow] AS
-SELECT b.*,
-       CAST(NULL AS int) AS [code_gb],
-       CAST(NULL AS nvarchar(50)) AS [code_hb],
-       CAST(NULL AS int) AS [code_kb],
-       CAST(NULL AS int) AS [code_mb],
-       CAST(NULL AS int) AS [code_t2b],
-       CAST(NULL AS int) AS [code_tb],
-       CAST(NULL AS nvarchar(50)) AS [MablageFish],
-       CAST(NULL AS nvarchar(50)) AS [ShomareFish]
+SELECT b.*, h.code_h AS code_hb, h.name_m AS name_hb,
+       (SELECT TOP (1) c.code_h FROM dbo.FishDaramad AS f JOIN dbo.code_hasab AS c ON c.salmali = f.salmali AND c.code_g = f.code_g_daramad AND c.code_k = f.code_k_daramad
+           AND c.code_m = f.code_m_daramad AND c.code_t = f.code_t_daramad AND c.code_t2 = f.code_t2_daramad AND c.code_a = f.code_a AND c.code_sh = f.code_sh AND c.code_b = f.code_b AND c.code_da = f.code_da AND c.code_dy = f.code_dy
+        WHERE f.id = b.id AND f.salmali = b.salmali AND f.code_a = b.code_a AND f.code_sh = b.code_sh AND f.code_b = b.code_b AND f.code_da = b.code_da AND f.code_dy = b.code_dy) AS code_hd,
+       (SELECT TOP (1) c.name_m FROM dbo.FishDaramad AS f JOIN dbo.code_hasab AS c ON c.salmali = f.salmali AND c.code_g = f.code_g_daramad AND c.code_k = f.code_k_daramad
+           AND c.code_m = f.code_m_daramad AND c.code_t = f.code_t_daramad AND c.code_t2 = f.code_t2_daramad AND c.code_a = f.code_a AND c.code_sh = f.code_sh AND c.code_b = f.code_b AND c.code_da = f.code_da AND c.code_dy = f.code_dy
+        WHERE f.id = b.id AND f.salmali = b.salmali AND f.code_a = b.code_a AND f.code_sh = b.code_sh AND f.code_b = b.code_b AND f.code_da = b.code_da AND f.code_dy = b.code_dy) AS name_hd
 FROM dbo.[Fish] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.salmali = b.salmali AND h.code_g = b.code_gb AND h.code_k = b.code_kb AND h.code_m = b.code_mb AND h.code_t = b.code_tb
+        AND h.code_t2 = b.code_t2b AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[goroh_hasab_a] AS
@@ -6934,13 +6990,17 @@ FROM dbo.[serch_hasab] AS b
      INNER JOIN dbo.ertabat_zirgroh_vabaste AS e ON e.code_g = b.code_g AND e.code_k = b.code_k AND e.code_m = b.code_m AND e.code_t = b.code_t AND e.code_t2 = b.code_t2 AND e.salmali = b.salmali AND e.code_a = b.code_a AND e.code_sh = b.code_sh AND e.code_b = b.code_b AND e.code_da = b.code_da AND e.code_dy = b.code_dy
 GO
 
+-- An organisation's bank accounts (shobe: the bank code_b, the account number fax; the organisation's
+-- codes in code_a, code_sha, code_b1, code_da, code_dy) with their bank's name, as the readers name them.
 CREATE VIEW [dbo].[shobe_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_ba],
-       CAST(NULL AS nvarchar(200)) AS [name],
-       (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
-       CAST(NULL AS nvarchar(100)) AS [name_k]
+       b.[code_b1] AS [code_ba],
+       b.[fax] AS [name],
+       k.[name_b],
+       k.[name_b] + N' - ' + b.[fax] AS [name_k]
 FROM dbo.[shobe] AS b
+LEFT JOIN dbo.[bank] AS k ON k.[code_b] = b.[code_b] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sha]
+     AND k.[code_ba] = b.[code_b1] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]
 GO
 
 CREATE VIEW [dbo].[tafsili_hasab2_a] AS
@@ -7034,6 +7094,31 @@ GO
 CREATE VIEW [dbo].[sanad_kol] AS SELECT        sanad.salmali, sanad.code_s, sanad.date_s, sanad.sharh, sanad.taraz, sanad.sabt_m, sanad.sabt_g, sanad.sum_bad, sanad.sum_bas, sanad.ekhtalaf, sanad.r,                          sanad.code_h, sanad.code_g, sanad.code_k, sanad.code_m, sanad.code_t, sanad.code_mh, LTRIM(RTRIM(sanad.sharh_articl)) AS sharh_articl, sanad.mab_bad, sanad.mab_bas,                           sanad.name_m, sanad.id, sanad.noe, sanad.noe_bad_bas, sanad.code_h_m, sanad.name_h_m, sanad.code_sal, sanad.sh_atf, sanad.noe_atf, kol_hasab.code_h AS code_hk,                          LTRIM(RTRIM(kol_hasab.name_k)) AS name_k, moein_hasab.code_h AS code_hm, LTRIM(RTRIM(moein_hasab.name_m)) AS name_mh, sanad.name_m AS name_t, sanad.shomare, sanad.code_a,                          sanad.code_sh, sanad.code_b, sanad.code_da, sanad.code_dy, sanad.chek, sanad.sh_fish, sanad.code_t2, sanad.code_goroh, sanad.code_zirgoroh, tafsili_hasab.code_h AS code_ht,                         LTRIM(RTRIM(tafsili_hasab.name_t)) AS name_ht, LTRIM(RTRIM(sanad.name_vabaste)) AS name_vabaste, code_hasab.name_m AS name_h, sanad.Atf FROM            sanad INNER JOIN                        kol_hasab ON sanad.salmali = kol_hasab.salmali AND sanad.code_g = kol_hasab.code_g AND sanad.code_k = kol_hasab.code_k AND sanad.code_a = kol_hasab.code_a AND                       sanad.code_sh = kol_hasab.code_sh AND sanad.code_b = kol_hasab.code_b AND sanad.code_da = kol_hasab.code_da AND sanad.code_dy = kol_hasab.code_dy INNER JOIN                      moein_hasab ON sanad.salmali = moein_hasab.salmali AND sanad.code_g = moein_hasab.code_g AND sanad.code_k = moein_hasab.code_k AND                      sanad.code_m = moein_hasab.code_m AND sanad.code_a = moein_hasab.code_a AND sanad.code_sh = moein_hasab.code_sh AND sanad.code_b = moein_hasab.code_b AND                     sanad.code_da = moein_hasab.code_da AND sanad.code_dy = moein_hasab.code_dy LEFT OUTER JOIN                    code_hasab ON sanad.code_t2 = code_hasab.code_t2 AND sanad.code_dy = code_hasab.code_dy AND sanad.code_da = code_hasab.code_da AND                    sanad.code_b = code_hasab.code_b AND sanad.code_sh = code_hasab.code_sh AND sanad.code_a = code_hasab.code_a AND sanad.code_t = code_hasab.code_t AND                   sanad.code_m = code_hasab.code_m AND sanad.code_k = code_hasab.code_k AND sanad.code_g = code_hasab.code_g AND sanad.salmali = code_hasab.salmali LEFT OUTER JOIN                 tafsili_hasab ON sanad.code_dy = tafsili_hasab.code_dy AND sanad.code_da = tafsili_hasab.code_da AND sanad.code_b = tafsili_hasab.code_b AND                 sanad.code_sh = tafsili_hasab.code_sh AND sanad.code_a = tafsili_hasab.code_a AND sanad.salmali = tafsili_hasab.salmali AND sanad.code_g = tafsili_hasab.code_g AND                  sanad.code_k = tafsili_hasab.code_k AND sanad.code_m = tafsili_hasab.code_m AND sanad.code_t = tafsili_hasab.code_t
 GO
 
+-- Each voucher's lines at every level (general, subsidiary, detail, linked), as the vouchers print
+-- them (the layouts over chap_sanad; Form_chape_sanad2 reads it for one voucher): the query of the
+-- procedure chap_sanadDehAllS that Form_chape_sanad2 creates, over every voucher.
+CREATE VIEW [dbo].[chap_sanad] AS
+SELECT salmali, code_s, date_s, SUM(mab_bad) - SUM(mab_bas) AS mab, code_g, code_k, code_hk, name_k, '0' AS code_m, '0' AS code_t, '0' AS code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 'kol' AS sath, '0' AS shomare, sharh, '0' AS sh_fish, code_a, code_sh, code_b, code_da, code_dy, '' AS sharh_articl, noe_bad_bas, '0' AS r FROM dbo.sanad_kol GROUP BY salmali, code_s, date_s, code_g, code_k, code_hk, name_k, sharh, code_a, code_sh, code_b, code_da, code_dy, noe_bad_bas 
+UNION SELECT salmali, code_s, date_s, SUM(mab_bad) - SUM(mab_bas) AS mab, code_g, code_k, code_hm, name_mh, code_m, '0' AS code_t, '0' AS code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 'moein' AS sath, '0' AS shomare, sharh, '0' AS sh_fish, code_a, code_sh, code_b, code_da, code_dy, '' AS sharh_articl, noe_bad_bas, '0' AS r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  ( (code_t > '0') OR (code_t = '0') AND (code_goroh > '0')) GROUP BY salmali, code_s, date_s, code_g, code_k, code_m, code_hm, name_mh, sharh, code_a, code_sh, code_b, code_da, code_dy, noe_bad_bas 
+UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, code_hm, name_m, code_m, '0' AS code_t, '0' AS code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 'kol' AS sath, shomare, sharh, sh_fish, code_a, code_sh, code_b, code_da, code_dy, sharh_articl, noe_bad_bas, r FROM dbo.sanad_kol AS sanad_kol_2 WHERE  (code_t = '0') AND (code_goroh = '0') 
+UNION SELECT salmali, code_s, date_s, SUM(mab_bad) - SUM(mab_bas) AS mab, code_g, code_k, code_ht, name_ht, code_m, code_t, '0' AS code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 't1' AS sath, '0' AS Expr1, sharh, '0' AS sh_fish, code_a, code_sh, code_b, code_da, code_dy, '' AS sharh_articl, noe_bad_bas, '0' AS r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  ( (code_t2 > '0') OR (code_t2 = '0') AND (code_goroh > '0')) GROUP BY salmali, code_s, date_s, code_g, code_k, code_m, code_t, code_ht, name_ht, sharh, code_a, code_sh, code_b, code_da, code_dy, noe_bad_bas HAVING (code_ht IS NOT NULL) 
+UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, code_ht, name_ht, code_m, code_t, '0' AS code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 't1' AS sath, shomare, sharh, sh_fish, code_a, code_sh, code_b, code_da, code_dy, sharh_articl, noe_bad_bas, r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  (code_t2 = '0') AND (code_t > 0) AND (code_goroh = '0') 
+UNION SELECT salmali, code_s, date_s, SUM(mab_bad) - SUM(mab_bas) AS mab, code_g, code_k, code_h, name_m, code_m, code_t, code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 't2' AS sath, '0' AS Expr1, sharh, '0' AS sh_fish, code_a, code_sh, code_b, code_da, code_dy, '' AS sharh_articl, noe_bad_bas, '0' AS r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  (code_t2 > '0') AND (code_goroh > '0') GROUP BY salmali, code_s, date_s, code_g, code_k, code_m, code_t, code_t2, code_h, name_m, sharh, code_a, code_sh, code_b, code_da, code_dy, noe_bad_bas 
+UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, code_h, name_m, code_m, code_t, code_t2, '0' AS code_goroh, '0' AS code_zirgoroh, 't2' AS sath, shomare, sharh, sh_fish, code_a, code_sh, code_b, code_da, code_dy, sharh_articl, noe_bad_bas, r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  (code_goroh = '0') AND (code_t2 > 0) 
+UNION SELECT salmali, code_s, date_s, mab_bad - mab_bas AS mab, code_g, code_k, code_h_m, name_vabaste, code_m, code_t, code_t2, code_goroh, code_zirgoroh, 'vabaste' AS sath, shomare, sharh, sh_fish, code_a, code_sh, code_b, code_da, code_dy, sharh_articl, noe_bad_bas, r FROM dbo.sanad_kol AS sanad_kol_1 WHERE  (code_goroh > '0')
+GO
+
+-- The credit ledgers' lines (Form_Show_Daftare_Etebarat reads them by position: 0 code_g, 4 and 5
+-- the debit and credit, 7 the voucher, 8 its date, 21 the line's narration): the voucher lines
+-- without the closing vouchers (noe 1, 2).
+CREATE VIEW [dbo].[daftar_atabarat] AS
+SELECT d.code_g, d.code_k, d.code_m, d.code_t, ISNULL(d.mab_bad, 0) AS mab_bad, ISNULL(d.mab_bas, 0) AS mab_bas, ISNULL(d.code_t2, 0) AS code_t2,
+       h.code_s, h.date_s, d.r, h.sabt_m, h.salmali, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy, h.sabt_g, h.noe, d.code_h, h.sharh, d.sharh_articl
+FROM dbo.sanad1 AS h INNER JOIN dbo.sanad2 AS d ON d.salmali = h.salmali AND d.code_s = h.code_s AND d.code_a = h.code_a AND d.code_sh = h.code_sh
+     AND d.code_b = h.code_b AND d.code_da = h.code_da AND d.code_dy = h.code_dy
+WHERE ISNULL(h.noe, 0) NOT IN (1, 2)
+GO
+
 CREATE PROCEDURE [dbo].[tafrig_bodje_10]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@date char(10),@TagsimArgam int) AS SELECT     dbo.boje_jam.code_g, dbo.boje_jam.code_k, dbo.boje_jam.code_m,     dbo.boje_jam.code_t, dbo.boje_jam.code_t2, dbo.boje_jam.code_hk,     dbo.boje_jam.name_k, dbo.boje_jam.code_hm, dbo.boje_jam.name_m,   dbo.boje_jam.code_ht, dbo.boje_jam.name_t, dbo.boje_jam.code_h_t2,     dbo.boje_jam.name_t2, CASE WHEN (dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas) IS NOT NULL  and  dbo.sanad_jam.code_k<'3' THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_jari, CASE WHEN dbo.sanad_jam.code_k='3'    THEN round((dbo.sanad_jam.mab_bad - dbo.sanad_jam.mab_bas)/@TagsimArgam,0) ELSE 0 END AS sahme_etabarat_omrani,  CASE WHEN (dbo.boje_jam.mab_boje_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_p ELSE 0 END as mab_boje_p,  CASE WHEN (dbo.boje_jam.mab_boje_m) IS NOT NULL   THEN dbo.boje_jam.mab_boje_m ELSE 0 END as mab_boje_m,  CASE WHEN (dbo.boje_jam.mab_boje_motamem_p) IS NOT NULL   THEN dbo.boje_jam.mab_boje_motamem_p ELSE 0 END as mab_boje_motamem_p,  CASE WHEN (dbo.boje_jam.mab_boje_motamem) IS NOT NULL  THEN dbo.boje_jam.mab_boje_motamem ELSE 0 END as mab_boje_motamem FROM         dbo.boje_jam LEFT OUTER JOIN    dbo.sanad_jam ( @date ) ON dbo.boje_jam.salmali = dbo.sanad_jam.salmali    and   dbo.boje_jam.code_g = dbo.sanad_jam.code_g AND   dbo.boje_jam.code_k = dbo.sanad_jam.code_k AND    dbo.boje_jam.code_m = dbo.sanad_jam.code_m AND      dbo.boje_jam.code_t = dbo.sanad_jam.code_t AND   dbo.boje_jam.code_t2 = dbo.sanad_jam.code_t2 AND      dbo.boje_jam.code_a = dbo.sanad_jam.code_a AND     dbo.boje_jam.code_sh = dbo.sanad_jam.code_sh AND      dbo.boje_jam.code_b = dbo.sanad_jam.code_b AND    dbo.boje_jam.code_da = dbo.sanad_jam.code_da AND     dbo.boje_jam.code_dy = dbo.sanad_jam.code_dy WHERE     dbo.boje_jam.salmali=@sal and  (dbo.boje_jam.code_g = '8')   and  dbo.boje_jam.code_a = @code_a  and dbo.boje_jam.code_sh = @code_sh and dbo.boje_jam.code_b = @code_b  and dbo.boje_jam.code_da = @code_da  and dbo.boje_jam.code_dy = @code_dy
 GO
 
@@ -7078,22 +7163,21 @@ WHERE a.salmali = @code_salmali
 GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy
 GO
 
--- Monthly statistics of budget heads (Form_Show_Amare_mahane): per group/head code 0 code_g,
--- 1 code_k, 2 name_k, 3 approved budget, 4 spent before @date_s_min, 5 spent from @date_s_min to
--- @date_s_max, 6 spent to @date_s_max, 7 amended budget; @noe = 1 limits the heads to
--- @code_g1/@code_k1 .. @code_g2/@code_k2.
+-- Monthly statistics of budget heads, as Form_Show_Amare_mahane reads them by position: 0 code_g,
+-- 1 code_k, 2 name_k, 3 approved budget, 4 the head's code and 5 its name (the grid's first
+-- columns), 6 the registered result from @date_s_min to @date_s_max (received for revenue,
+-- group 7; spent otherwise; closing vouchers left out), 7 the amended budget; @noe = 1 limits the
+-- heads to @code_g1/@code_k1 .. @code_g2/@code_k2.
 CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @code_b char(10), @code_da char(10),
     @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
     @code_g2 int, @code_k2 int) AS
 SELECT k.code_g, k.code_k, k.name_k,
        (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s < @date_s_min AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_gabl,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
+       k.code_h AS code_hk, k.name_k AS name_h,
+       (SELECT SUM(CASE WHEN k.code_g = 7 THEN s.mab_bas - s.mab_bad ELSE s.mab_bad - s.mab_bas END) FROM dbo.daftar_atabarat AS s
+            WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k AND s.sabt_m = 1
             AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
-       (SELECT SUM(s.mab_bad - s.mab_bas) FROM dbo.sanad AS s WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k
-            AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_ta,
        (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
             AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
 FROM dbo.kol_hasab AS k

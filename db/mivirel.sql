@@ -952,23 +952,25 @@ CREATE TABLE [dbo].[mablag_kala] (
 )
 GO
 
+-- Columns in the order the load from last year (Form_mojode_aval_dorea_r1.ToolStripButton10)
+-- fills a copy of this table's rows by position before it bulk-copies them back.
 CREATE TABLE [dbo].[mojode_aval_dore] (
     [salmali] int NULL,
     [code] numeric(18, 0) NULL,
     [Date] char(10) NULL,
     [code_a] char(10) NULL,
     [r] int NULL,
-    [name_k] nvarchar(200) NULL,
     [code_k] int NULL DEFAULT ((0)),
-    [falag] char(1) NULL,
-    [code_k_g] int NULL DEFAULT ((0)),
-    [code_k_k] int NULL DEFAULT ((0)),
+    [name_k] nvarchar(200) NULL,
     [vahad] nvarchar(50) NULL,
-    [name_a] nvarchar(200) NULL,
     [tadad] float NULL DEFAULT ((0)),
     [mablag_v] nvarchar(50) NULL,
     [mablag_k] numeric(18, 0) NULL DEFAULT ((0)),
-    [Sabt] bit NULL DEFAULT ((0))
+    [name_a] nvarchar(200) NULL,
+    [Sabt] bit NULL DEFAULT ((0)),
+    [falag] char(1) NULL,
+    [code_k_g] int NULL DEFAULT ((0)),
+    [code_k_k] int NULL DEFAULT ((0))
 )
 GO
 
@@ -1245,6 +1247,11 @@ CREATE TABLE [dbo].[sabt_asnad] (
 )
 GO
 
+-- The program's options, one row, as the database is made: the forms read Rows(0) of it (the
+-- asset receipt, the main window's start) and the start adds its further option columns.
+INSERT INTO dbo.sabt_asnad (forosh_ba_mojode_manfi, sarrasid_chek_m, sarrasid_chek_sh, mande_khals) VALUES (N'0', N'0', N'0', 0)
+GO
+
 CREATE TABLE [dbo].[sal_mali] (
     [code] numeric(18, 0) NULL,
     [name] nvarchar(200) NULL,
@@ -1397,6 +1404,11 @@ CREATE TABLE [dbo].[sharcat] (
 )
 GO
 
+-- The company's one row, as the database is made: the company-details window
+-- (Form_moshakhasat_shercat) updates it with no WHERE, and the main window reads its name.
+INSERT INTO dbo.sharcat (name, astan, Address, tel, fax) VALUES (N'', N'', N'', N'', N'')
+GO
+
 CREATE TABLE [dbo].[taraz_a] (
     [code_g] int NULL,
     [code_m] int NULL,
@@ -1419,39 +1431,41 @@ CREATE TABLE [dbo].[vahed_kala] (
 )
 GO
 
+-- A user's menu rights (read at sign-in): the user screen writes code, name and password, and
+-- a new user gets every right.
 CREATE TABLE [dbo].[vorod] (
     [name] nvarchar(200) NULL,
     [ramze] nvarchar(50) NULL,
     [code] numeric(18, 0) NULL,
     [arm] image NULL,
-    [shercat] nvarchar(50) NULL,
-    [sal_mali] nvarchar(50) NULL,
-    [anbar] nvarchar(50) NULL,
-    [vahed] nvarchar(50) NULL,
-    [kala] bit NULL,
-    [hasab] nvarchar(50) NULL,
-    [tarif_karbar] nvarchar(50) NULL,
-    [takhir_ramz] nvarchar(50) NULL,
-    [tahia_poshtiban] nvarchar(50) NULL,
-    [bazyabi_poshtiban] nvarchar(50) NULL,
-    [bazkardan_gofl] nvarchar(50) NULL,
-    [gabz_riali] nvarchar(50) NULL,
-    [havale_riali] nvarchar(50) NULL,
-    [entagal_anbar] nvarchar(50) NULL,
-    [gabz_amval] nvarchar(50) NULL,
-    [havale_amval] nvarchar(50) NULL,
-    [forosh_amval] nvarchar(50) NULL,
-    [mojode_aval] nvarchar(50) NULL,
-    [kardaks] nvarchar(50) NULL,
-    [gozaresh_anbardari] nvarchar(50) NULL,
-    [daftar_anbar] nvarchar(50) NULL,
-    [daftar_amval] nvarchar(50) NULL,
-    [mojode_a_d_a] nvarchar(50) NULL,
-    [mojode_a_d_a_v] nvarchar(50) NULL,
-    [entagalamval] nvarchar(50) NULL,
-    [DarkhastKar] nvarchar(50) NULL,
-    [DarKastKharid] nvarchar(50) NULL,
-    [DarkhastKala] nvarchar(50) NULL,
+    [shercat] nvarchar(50) NULL DEFAULT ('True'),
+    [sal_mali] nvarchar(50) NULL DEFAULT ('True'),
+    [anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [vahed] nvarchar(50) NULL DEFAULT ('True'),
+    [kala] bit NULL DEFAULT ((1)),
+    [hasab] nvarchar(50) NULL DEFAULT ('True'),
+    [tarif_karbar] nvarchar(50) NULL DEFAULT ('True'),
+    [takhir_ramz] nvarchar(50) NULL DEFAULT ('True'),
+    [tahia_poshtiban] nvarchar(50) NULL DEFAULT ('True'),
+    [bazyabi_poshtiban] nvarchar(50) NULL DEFAULT ('True'),
+    [bazkardan_gofl] nvarchar(50) NULL DEFAULT ('True'),
+    [gabz_riali] nvarchar(50) NULL DEFAULT ('True'),
+    [havale_riali] nvarchar(50) NULL DEFAULT ('True'),
+    [entagal_anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [gabz_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [havale_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [forosh_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_aval] nvarchar(50) NULL DEFAULT ('True'),
+    [kardaks] nvarchar(50) NULL DEFAULT ('True'),
+    [gozaresh_anbardari] nvarchar(50) NULL DEFAULT ('True'),
+    [daftar_anbar] nvarchar(50) NULL DEFAULT ('True'),
+    [daftar_amval] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_a_d_a] nvarchar(50) NULL DEFAULT ('True'),
+    [mojode_a_d_a_v] nvarchar(50) NULL DEFAULT ('True'),
+    [entagalamval] nvarchar(50) NULL DEFAULT ('True'),
+    [DarkhastKar] nvarchar(50) NULL DEFAULT ('True'),
+    [DarKastKharid] nvarchar(50) NULL DEFAULT ('True'),
+    [DarkhastKala] nvarchar(50) NULL DEFAULT ('True'),
     [d_s_kh] nvarchar(50) NULL,
     [sal] int NULL DEFAULT ((0))
 )
@@ -1480,36 +1494,6 @@ CREATE TABLE [dbo].[zirgroh_vabaste] (
     [PrintOragM] int NULL DEFAULT ((0)),
     [sarfnazar] nvarchar(50) NULL,
     [Darsadkhak] nvarchar(50) NULL
-)
-GO
-
-CREATE TABLE [dbo].[daftar_amval] (
-    [sh_amval] numeric(18, 0) NULL,
-    [salmali] int NULL,
-    [code_a] char(10) NULL,
-    [name_a] nvarchar(200) NULL,
-    [code_g] int NULL,
-    [date_g] nvarchar(10) NULL,
-    [code_k] int NULL,
-    [code_g_k] int NULL,
-    [code_m_k] int NULL,
-    [name_k] nvarchar(100) NULL,
-    [tadad_g] nvarchar(50) NULL,
-    [mab_v_g] int NULL,
-    [sh_darkhast] numeric(6, 0) NULL,
-    [code_h] char(20) NULL,
-    [date_h] nvarchar(10) NULL,
-    [tadad_h] nvarchar(50) NULL,
-    [mab_v_h] int NULL,
-    [Sath] nvarchar(50) NULL,
-    [code_m_m] int NULL,
-    [name_m] nvarchar(50) NULL,
-    [noe] smallint NULL,
-    [code_f] int NULL,
-    [date_f] nvarchar(10) NULL,
-    [sh_soratjalase] nvarchar(50) NULL,
-    [Mab] numeric(18, 0) NULL,
-    [mojode] nvarchar(50) NULL
 )
 GO
 
@@ -1670,6 +1654,39 @@ GO
 -- The code ALTERs this view at start once it has added code_dy; until then
 -- those columns read NULL here.
 CREATE VIEW [dbo].[mojode_aval_dore_amval_vahedha_show] AS SELECT        mojode_aval_dore_amval_vahedha.salmali, mojode_aval_dore_amval_vahedha.code, mojode_aval_dore_amval_vahedha.date,        mojode_aval_dore_amval_vahedha.code_a, mojode_aval_dore_amval_vahedha.r, mojode_aval_dore_amval_vahedha.code_k,      mojode_aval_dore_amval_vahedha.name_k, mojode_aval_dore_amval_vahedha.vahad, mojode_aval_dore_amval_vahedha.tadad,      mojode_aval_dore_amval_vahedha.mablag_v, mojode_aval_dore_amval_vahedha.mablag_k, mojode_aval_dore_amval_vahedha.name_a,     mojode_aval_dore_amval_vahedha.sabt, mojode_aval_dore_amval_vahedha.falag, mojode_aval_dore_amval_vahedha.code_k_g,       mojode_aval_dore_amval_vahedha.code_k_k, mojode_aval_dore_amval_vahedha.sh_amval, mojode_aval_dore_amval_vahedha.code_k_m,      mojode_aval_dore_amval_vahedha.code_m_m, hasab_moein.name2 AS name_m, hasab_moein.code_h AS code_h_m,    mojode_aval_dore_amval_vahedha.code_k_t, mojode_aval_dore_amval_vahedha.code_m_t, hasab_moein_1.name2 AS name_t,    hasab_moein_1.code_h AS code_h_t, NULL AS [code_dy]  FROM            mojode_aval_dore_amval_vahedha LEFT OUTER JOIN   hasab_moein AS hasab_moein_1 ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein_1.salmali AND    mojode_aval_dore_amval_vahedha.code_k_t = hasab_moein_1.code1 AND   mojode_aval_dore_amval_vahedha.code_m_t = hasab_moein_1.code2 LEFT OUTER JOIN  hasab_moein ON mojode_aval_dore_amval_vahedha.salmali = hasab_moein.salmali AND       mojode_aval_dore_amval_vahedha.code_k_m = hasab_moein.code1 AND     mojode_aval_dore_amval_vahedha.code_m_m = hasab_moein.code2
+GO
+
+-- The asset register (Form_gozarsh_amval's reports and the code's view daftar_amvalAsli read it):
+-- each asset of an asset receipt, of the opening assets and of the opening assets of the units, with
+-- its issue and its sale or scrapping, and each transfer between units (mojode 3, 1, 2, 4, 5), as
+-- Form_main's function daftar_amvalfu gives it, over the one village this database holds.
+CREATE VIEW [dbo].[daftar_amval] AS
+SELECT g_anbar.salmali, g_anbar.code_a, g_anbar.name AS name_a, g_anbar.code_g, g_anbar.date AS date_g, g_anbar.code_k, g_anbar.code_g_k, g_anbar.code_m_k,
+       g_anbar.name2 AS name_k, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g, g_anbar.sh_darkhast, havale_a.code_h, havale_a.date AS date_h, havale_a.tadad AS tadad_h,
+       havale_a.mab_v AS mab_v_h, 2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.sh_amval, g_anbar.noe, forosh_amval.code_f,
+       forosh_amval.date_f, forosh_amval.sh_soratjalase, forosh_amval.mab, '3' AS mojode
+FROM g_anbar LEFT OUTER JOIN havale_a ON g_anbar.sh_amval = havale_a.sh_amval LEFT OUTER JOIN forosh_amval ON g_anbar.sh_amval = forosh_amval.sh_amval
+WHERE g_anbar.noe = 'b'
+UNION
+SELECT mojode_aval_dore_amval.salmali, mojode_aval_dore_amval.code_a, mojode_aval_dore_amval.name_a, mojode_aval_dore_amval.code, mojode_aval_dore_amval.date,
+       mojode_aval_dore_amval.code_k, mojode_aval_dore_amval.code_k_g, mojode_aval_dore_amval.code_k_k, mojode_aval_dore_amval.name_k, mojode_aval_dore_amval.tadad,
+       mojode_aval_dore_amval.mablag_v, 0, havale_a_1.code_h, havale_a_1.date, havale_a_1.tadad, havale_a_1.mab_v, 2, havale_a_1.code_m_m,
+       havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, mojode_aval_dore_amval.sh_amval, 'b', forosh_amval_1.code_f, forosh_amval_1.date_f, forosh_amval_1.sh_soratjalase,
+       forosh_amval_1.mab, '1'
+FROM mojode_aval_dore_amval LEFT OUTER JOIN forosh_amval AS forosh_amval_1 ON forosh_amval_1.sh_amval = mojode_aval_dore_amval.sh_amval
+     LEFT OUTER JOIN havale_a AS havale_a_1 ON mojode_aval_dore_amval.sh_amval = havale_a_1.sh_amval
+UNION
+SELECT v.salmali, v.code_a, v.name_a, 0, '', v.code_k, v.code_k_g, v.code_k_k, v.name_k, 0, 0, 0, v.code, v.date, v.tadad, v.mablag_v, 2, v.code_m_m, v.name_m,
+       v.code_m_t, v.name_t, v.sh_amval, 'b', forosh_amval.code_f, forosh_amval.date_f, forosh_amval.sh_soratjalase, forosh_amval.mab, '2'
+FROM mojode_aval_dore_amval_vahedha_show AS v LEFT OUTER JOIN forosh_amval ON v.sh_amval = forosh_amval.sh_amval
+UNION
+SELECT e.salmali, havale_a.code_a, havale_a.name_a, '0', '', e.code_h_k, e.code_k_k, e.code_m_k, e.name_k, '0', '0', 0, e.Id, e.Date, e.tadad, e.mab_v, '0',
+       e.CodeMMagsad, e.name_h_Magdad, e.CodeMTahvilgirande, e.name_h_Tahvilgirande, e.IdAmval, 'b', '0', '', '', '0', '4'
+FROM entagal_amval_show AS e INNER JOIN havale_a ON e.IdAmval = havale_a.sh_amval
+UNION
+SELECT e.salmali, u.code_a, u.name_a, '0', '', e.code_h_k, e.code_k_k, e.code_m_k, e.name_k, '0', '0', 0, e.Id, e.Date, e.tadad, e.mab_v, '0',
+       e.CodeMMagsad, e.name_h_Magdad, e.CodeMTahvilgirande, e.name_h_Tahvilgirande, e.IdAmval, 'b', '0', '', '', '0', '5'
+FROM entagal_amval_show AS e INNER JOIN mojode_aval_dore_amval_vahedha AS u ON e.IdAmval = u.sh_amval
 GO
 
 CREATE VIEW [dbo].[daftar_anbar]  AS  SELECT     g_anbar.salmali, g_anbar.code_a, g_anbar.name, g_anbar.code_g, isnull(g_anbar.date,'') AS date_g, g_anbar.code_k,       g_anbar.code_g_k, g_anbar.code_m_k, g_anbar.name2, g_anbar.tadad AS tadad_g, g_anbar.mab_v AS mab_v_g,      g_anbar.sh_darkhast, havale_a.code_h, isnull(havale_a.date,'') AS date_h, havale_a.tadad AS tadad_h, havale_a.mab_v AS mab_v_h,      2 AS sath, havale_a.code_m_m, havale_a.name_m, havale_a.code_m_t, havale_a.name_t, g_anbar.r, g_anbar.date  FROM         g_anbar INNER JOIN      havale_a ON g_anbar.salmali = havale_a.salmali AND g_anbar.code_a = havale_a.code_a AND       g_anbar.code_g = havale_a.sh_gabz_r AND g_anbar.noe = 'a' AND havale_a.noe = 'a' AND       g_anbar.tadad = havale_a.tadad AND g_anbar.code_g_k = havale_a.code_k_k AND       g_anbar.code_m_k = havale_a.code_m_k  UNION  SELECT     g_anbar_1.salmali, g_anbar_1.code_a, g_anbar_1.name AS name_a, g_anbar_1.code_g,isnull( g_anbar_1.date,'') AS date_g, g_anbar_1.code_k,       g_anbar_1.code_g_k, g_anbar_1.code_m_k, g_anbar_1.name2 AS name_k, g_anbar_1.tadad AS tadad_g, g_anbar_1.mab_v AS mab_v_g,      g_anbar_1.sh_darkhast, havale_a_1.code_h, isnull(havale_a_1.date,'') AS date_h, havale_a_1.tadad AS tadad_h, havale_a_1.mab_v AS mab_v_h, 1 AS sath,        havale_a_1.code_m_m, havale_a_1.name_m, havale_a_1.code_m_t, havale_a_1.name_t, g_anbar_1.r, g_anbar_1.date  FROM         g_anbar AS g_anbar_1 LEFT OUTER JOIN    havale_a AS havale_a_1 ON g_anbar_1.noe = havale_a_1.noe AND g_anbar_1.salmali = havale_a_1.salmali AND       g_anbar_1.code_a = havale_a_1.code_a AND g_anbar_1.code_g = havale_a_1.sh_gabz_r  WHERE     (havale_a_1.code_h IS NULL) AND (g_anbar_1.noe = 'a')  UNION  SELECT     havale_a_2.salmali, havale_a_2.code_a, havale_a_2.name_a, g_anbar_2.code_g, isnull(g_anbar_2.date,'') AS date_g, havale_a_2.code_h_k,             havale_a_2.code_k_k, havale_a_2.code_m_k, havale_a_2.name_k, g_anbar_2.tadad AS tadad_g, g_anbar_2.mab_v AS mab_v_g,             g_anbar_2.sh_darkhast, havale_a_2.code_h, isnull(havale_a_2.date,'') AS date_h, havale_a_2.tadad AS tadad_h, havale_a_2.mab_v AS mab_v_h, 3 AS sath,             havale_a_2.code_m_m, havale_a_2.name_m, havale_a_2.code_m_t, havale_a_2.name_t, havale_a_2.r, havale_a_2.date  FROM         g_anbar AS g_anbar_2 RIGHT OUTER JOIN      havale_a AS havale_a_2 ON g_anbar_2.noe = havale_a_2.noe AND g_anbar_2.salmali = havale_a_2.salmali AND       g_anbar_2.code_a = havale_a_2.code_a AND g_anbar_2.code_g = havale_a_2.sh_gabz_r   WHERE     (g_anbar_2.code_g IS NULL) AND (havale_a_2.noe = 'a')

@@ -33,13 +33,10 @@ namespace Bravara
         // Report filter texts that the levy report forms pass to one another.
         public static string s2 = "", s12 = "", ss12 = "", ss22 = "", m2 = "", m12 = "", e12 = "", g2 = "", noe2 = "", ch2 = "", IDP2 = "";
 
-        private static SqlConnection conOwn;
-
-        /// <summary>The company database: the connection Fensaro holds open, unless one is set here.</summary>
+        /// <summary>The company database: the connection Fensaro holds open.</summary>
         public static SqlConnection con
         {
-            get { return conOwn ?? FensaroCon(); }
-            set { conOwn = value; }
+            get { return FensaroCon(); }
         }
 
         // Apart, so that Fensaro is loaded only when its connection is asked for.
@@ -96,10 +93,12 @@ namespace Bravara
             return dt;
         }
 
-        /// <summary>The number at the start of the text, as VB's Val reads it ("1,200" gives 1; "" gives 0).</summary>
+        /// <summary>The number at the start of the text, as VB's Val reads it once the thousands
+        /// separators of the amount boxes are taken out ("1,200" gives 1200; "" gives 0): the forms
+        /// read their amount boxes (TypeAll Money, Pool, ...), which show "20,000", through it.</summary>
         public static double Val(object text)
         {
-            return Microsoft.VisualBasic.Conversion.Val(Convert.ToString(text) ?? "");
+            return Microsoft.VisualBasic.Conversion.Val((Convert.ToString(text) ?? "").Replace(",", ""));
         }
 
         /// <summary>Text with Arabic yeh and kaf written as the Persian letters.</summary>

@@ -415,6 +415,9 @@ namespace Bravara
         {
             ClsFunction.ParvaneInInternet = Fensaro.set_narmafzar.SystemParvane;
             Classfrm.dRemoteDate = Fensaro.ClassGetDateServer.GetNetRemoteTOD(Fensaro.set_data.ServerName);
+            // The village and year pickers (calriro) take this year's fiscal year by calriro's server date,
+            // which only calriro's own main window sets as it opens.
+            calriro.modPublic.dRemoteDate = Classfrm.dRemoteDate;
             if (calriro.set_data.code != "110")
                 ribbonGroup18.Visible = false;
 
@@ -680,6 +683,8 @@ namespace Bravara
             calriro.set_narmafzar.NoeMali = 3;
             calriro.set_data.NoeBarname = "Dehyari";
             calriro.set_data.LodeSalmali();
+            // Under Mono a modal picker that hides itself (calriro's pickers do) leaves this window disabled.
+            Enabled = true;
             labelCommand2.Text = ClsFunction.Name_dy;
             labelCommand7.Text = ClsFunction.NameSalmali;
         }
@@ -704,6 +709,7 @@ namespace Bravara
             calriro.set_narmafzar.NoeMali = 3;
             calriro.set_data.NoeBarname = "Dehyari";
             calriro.set_data.Lode();
+            Enabled = true;
 
         }
 
@@ -851,6 +857,17 @@ namespace Bravara
             // so what follows depends on how FunQry handles that error.
             ClsFunction.FunQry(false, " CREATE VIEW [dbo].[Table_ER_ZarayebShow] AS SELECT        dbo.Table_ER_Zarayeb.IdZ, dbo.Table_ER_Zarayeb.Id, dbo.Table_ER_ZarayebList.Noe, dbo.Table_ER_Zarayeb.NoeGroh, dbo.Table_ER_Zarayeb.Darsad, dbo.Table_ER_Zarayeb.DateAs,      dbo.Table_ER_Zarayeb.DateTa FROM            dbo.Table_ER_ZarayebList INNER JOIN   dbo.Table_ER_Zarayeb ON dbo.Table_ER_ZarayebList.Id = dbo.Table_ER_Zarayeb.IdZ ");
             ClsFunction.FunQry(false, " CREATE VIEW [dbo].[Table_AR_M_AvarezShow] AS SELECT         dbo.Table_AR_M_Avarez_Formul.CodeAvarez, dbo.Table_AR_M_Avarez_Formul.CodeAvarezNahve, dbo.Table_AR_M_Avarez_Formul.Id, dbo.Table_AR_M_Avarez_Formul.code_dy,        dbo.Table_AR_M_Avarez_Formul.FormulEn, dbo.Table_AR_M_Avarez.Name, dbo.Table_AR_M_Avarez_nahvemohasebe.DateSodur, dbo.Table_AR_M_Avarez_nahvemohasebe.DateEjra,        dbo.Table_AR_M_Avarez_nahvemohasebe.DateEtebar, dbo.Table_AR_M_Avarez.NoeMablagh, dbo.Table_AR_M_Avarez_nahvemohasebe.MabnayeMohasebe FROM            dbo.Table_AR_M_Avarez INNER JOIN       dbo.Table_AR_M_Avarez_nahvemohasebe ON dbo.Table_AR_M_Avarez.code_dy = dbo.Table_AR_M_Avarez_nahvemohasebe.code_dy AND        dbo.Table_AR_M_Avarez.Id = dbo.Table_AR_M_Avarez_nahvemohasebe.CodeAvarez INNER JOIN    dbo.Table_AR_M_Avarez_Formul ON dbo.Table_AR_M_Avarez_nahvemohasebe.CodeAvarez = dbo.Table_AR_M_Avarez_Formul.CodeAvarez AND   dbo.Table_AR_M_Avarez_nahvemohasebe.code_dy = dbo.Table_AR_M_Avarez_Formul.code_dy AND dbo.Table_AR_M_Avarez_nahvemohasebe.Id = dbo.Table_AR_M_Avarez_Formul.CodeAvarezNahve ");
+        }
+
+        /// <summary>
+        /// Under Mono a modal window disables every form the program has opened, hidden ones too,
+        /// while it is shown: the windows an earlier opening of this one showed are enabled again.
+        /// </summary>
+        private void Frm_main1_VisibleChanged(object sender, EventArgs e)
+        {
+            if (Visible)
+                foreach (Form f in Application.OpenForms)
+                    if (!f.Visible) f.Enabled = true;
         }
 
         private void buttonCommand57_Click(object sender, CommandEventArgs e)

@@ -96,14 +96,14 @@ Partial Public Class Form_DarkhastKharid1
 
 
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyUp
-        ' This reloads on every key release while t1 is not blank.
-        If Trim(t1.Text) <> "" Then
+        ' Enter in a non-empty t1 opens the request, or writes it when it is new (insert1_aval).
+        If e.KeyCode = Keys.Enter And Trim(t1.Text) <> "" Then
             insert1_aval()
 
         End If
     End Sub
 
-    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub me_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Keys.F4 Then
             sabt_a()
@@ -196,7 +196,7 @@ Partial Public Class Form_DarkhastKharid1
         End If
     End Sub
 
-    Private Sub Form_Gabz_Anbar_riyali_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_Gabz_Anbar_riyali_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ta1.BackColor = Color.PowderBlue
         ta2.BackColor = Color.PowderBlue
         ta3.BackColor = Color.PowderBlue

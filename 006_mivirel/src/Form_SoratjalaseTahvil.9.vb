@@ -186,7 +186,8 @@ Partial Public Class Form_SoratjalaseTahvil
                 ' more.
                 If Val(Replace(TextBox4.Text, ",", "")) = 0 Then Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", , MessageBoxIcon.Error) : Exit Sub
 
-                Dim sabt_sanada As New Form_sabt_sanada
+                ' The accounting part's voucher window, which posts the minutes set_data.code_s -3 names.
+                Dim sabt_sanada As New calriro.Form_sabt_sanada
                 ' "-3" means no voucher yet. After the dialog, a value below 1 means nothing was
                 ' posted, and the record is left unmarked.
                 set_data.code_s = "-3"
@@ -194,7 +195,8 @@ Partial Public Class Form_SoratjalaseTahvil
                 set_data.date_s = TextBox2.Text.Trim
                 set_data.id_salmali = CInt(codesalmali)
                 set_data.date_roze = RTrim(Form_main.data1)
-                set_data.salmali = Mid(RTrim(Form_main.data1), 1, 4)
+                ' The fiscal year's own year (its start's), which the voucher window holds the voucher's date to.
+                set_data.salmali = Val(sal)
                 Dim SabtagmieyeAmval As Boolean = False
 
                 ' dtp must already hold at least one row here, or this line throws.

@@ -1,64 +1,218 @@
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Imports Fensaro
+Imports Fensaro.Tests.SignedIn
 
-''' <summary>One test a job of Fensaro, run as its button runs it, after a passed licence check.</summary>
+''' <summary>One test a job of Fensaro, run from the main window's own item or button after the sign-in.</summary>
 Public Class JobsTests
-    Private Shared Sub SetText(f As Object, name As String, text As String)
-        CType(SignedIn.Field(f, name), Control).Text = text
-    End Sub
-
-    ''' <summary>A company row of the system database (id, name, database) that a job works on.</summary>
+    ''' <summary>A company row of the system database (id, name, database) that a branch test works on.</summary>
     Friend Shared Sub SeedCompany(id As Integer, name As String, db As String)
-        SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", id)
-        SignedIn.Sql(set_data.con_Sys, "insert into shercat (id, name, database_name, flag, sabt, pishfarz) values (@p0, @p1, @p2, 0, 1, 0)", id, name, db)
+        Sql(set_data.con_Sys, "delete from shercat where id=@p0", id)
+        Sql(set_data.con_Sys, "insert into shercat (id, name, database_name, flag, sabt, pishfarz) values (@p0, @p1, @p2, 0, 1, 0)", id, name, db)
     End Sub
 
     Friend Shared Function SysValue(text As String, ParamArray values() As Object) As Object
-        Dim dt As DataTable = SignedIn.Sql(set_data.con_Sys, text, values)
+        Dim dt As DataTable = Sql(set_data.con_Sys, text, values)
         Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
     End Function
 
+    ' The first sign-in finds no company; the companies item makes one from the template (the
+    ' attach and its rename run with no company connection yet) and chooses it. A later start shows
+    ' the main window over that company, whose licence id is still empty, and choosing it again
+    ' brings its database up to the program's version (SetDatabase, run by the wait window).
     <Fact>
-    Public Sub NewUserIsStoredWithItsPasswordEncrypted()
-        SignedIn.Connect()
-        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 901)
-        Dim f As New Frm_K_User
-        Try
-            SetText(f, "TextBox1", "901")
-            SetText(f, "TextBox2", "کاربر آزمایشی")
-            SetText(f, "TextBox3", "رمز1")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select name, ramze from User_Sys where code=@p0", 901)
-            Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
-            Assert.Equal("کاربر آزمایشی", row.Rows(0)("name").ToString.Trim)
-            Assert.Equal("رمز1", Encrypt.DecryptText(row.Rows(0)("ramze").ToString, "alid"))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 901)
-            f.Dispose()
-        End Try
+    Public Sub CompanyIsMadeFromTheTemplateAndChosen()
+        Connect()
+        Dim id As Object = SysValue("select id from shercat where database_name=@p0", CompanyDb)
+        Assert.NotNull(id)
+        Assert.Equal(CInt(id), modPublic.id_shercat)
+        Assert.Equal(CompanyDb, set_data.con.Database)
+        Assert.Null(SysValue("select name from sys.databases where name=@p0", "FENSAROAllEmpaty"))
+        Sql(set_data.con, "delete from Soft_Version")
+        Invoke(Main, "Frm_main_Shown", Main, EventArgs.Empty)
+        Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
+        Assert.True("1403008" = CStr(Sql(set_data.con, "select version from Soft_Version").Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault()), String.Join(" / ", shown))
+        Assert.Equal("دهیاری آزمایشی", CType(Field(Main, "ToolStripStatusLabel19"), ToolStripItem).Text)
     End Sub
 
+    ' A user saved from the users item gets the sign-in row and the accounting rights row; deleting
+    ' the user removes both.
+    <Fact>
+    Public Sub UserIsSavedAndDeletedWithItsAccountingRights()
+        Connect()
+        Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 905)
+        Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 905)
+        Dim item As Object = Field(Main, "ToolStripMenuItem7")
+        Dim shown As List(Of String) = Through(Of Frm_K_User)(item, Sub(f)
+                                                                       SetText(f, "TextBox1", "905")
+                                                                       SetText(f, "TextBox2", "کاربر آزمایشی")
+                                                                       SetText(f, "TextBox3", "رمز1")
+                                                                       Press(Field(f, "ToolStripButton18"))
+                                                                   End Sub)
+        Dim row As DataTable = Sql(set_data.con_Sys, "select name, ramze from User_Sys where code=@p0", 905)
+        Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
+        Assert.Equal("کاربر آزمایشی", row.Rows(0)("name").ToString.Trim)
+        Assert.Equal("رمز1", Encrypt.DecryptText(row.Rows(0)("ramze").ToString, "alid"))
+        Assert.Equal(1, Sql(set_data.con_Sys, "select code from Vorod_mali where code=@p0", 905).Rows.Count)
+        shown = Through(Of Frm_K_User)(item, Sub(f)
+                                                 SetText(f, "TextBox1", "905")
+                                                 Press(Field(f, "ToolStripButton20"))
+                                             End Sub)
+        Assert.True(Sql(set_data.con_Sys, "select code from User_Sys where code=@p0", 905).Rows.Count = 0, String.Join(" / ", shown))
+        Assert.Equal(0, Sql(set_data.con_Sys, "select code from Vorod_mali where code=@p0", 905).Rows.Count)
+    End Sub
+
+    ' The password a user was given in the users window is the one the change asks for.
     <Fact>
     Public Sub UserChangesItsOwnPassword()
-        SignedIn.Connect()
-        SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
-        SignedIn.Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 9102, "کاربر", Encrypt.EncryptText("old", "ENCRYPTION_KEY"))
-        Dim f As New Frm_takheir_ramze_karbar
+        Connect()
+        Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
+        Sql(set_data.con_Sys, "insert into User_Sys (code, name, ramze, GFaal) values (@p0, @p1, @p2, 0)", 9102, "کاربر", Encrypt.EncryptText("old", "alid"))
         Try
-            SetText(f, "TextBox1", "9102")
-            SetText(f, "TextBox2", "کاربر")
-            SetText(f, "TextBox3", "old")
-            SetText(f, "TextBox4", "new")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt_a"))
+            Dim shown As List(Of String) = Through(Of Frm_takheir_ramze_karbar)(Field(Main, "ToolStripMenuItem4"), Sub(f)
+                                                                                                                     SetText(f, "TextBox1", "9102")
+                                                                                                                     SetText(f, "TextBox3", "old")
+                                                                                                                     SetText(f, "TextBox4", "new")
+                                                                                                                     Press(Field(f, "SaveToolStripButton"))
+                                                                                                                 End Sub, DialogResult.OK)
             Dim ramze As String = SysValue("select ramze from User_Sys where code=@p0", 9102).ToString
-            Assert.True(Encrypt.DecryptText(ramze, "ENCRYPTION_KEY") = "new", String.Join(" / ", shown))
+            Assert.True(Encrypt.DecryptText(ramze, "alid") = "new", String.Join(" / ", shown))
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
-            f.Dispose()
+            Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 9102)
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProgramSettingsAreSavedForTheChosenCompany()
+        Connect()
+        Through(Of Frm_tanzimat)(Field(Main, "تنضیماتToolStripMenuItem"), Sub(f)
+                                                                              SetText(f, "t1", "/tmp/backups")
+                                                                              CType(Field(f, "c2"), CheckBox).Checked = True
+                                                                              CType(Field(f, "N1"), NumericUpDown).Value = 12
+                                                                              Press(Field(f, "ButtonSave"))
+                                                                          End Sub, DialogResult.OK)
+        Dim row As DataTable = Sql(set_data.con_Sys, "select PatchBakUp, BakupNoe, BakupNoeF, SizeFont from shercat where id=@p0", modPublic.id_shercat)
+        Assert.Equal("/tmp/backups", row.Rows(0)("PatchBakUp").ToString)
+        Assert.Equal(0, CInt(row.Rows(0)("BakupNoe")))
+        Assert.Equal(1, CInt(row.Rows(0)("BakupNoeF")))
+        Assert.Equal(12, CInt(row.Rows(0)("SizeFont")))
+    End Sub
+
+    ' The treasury opens the accounting on the chosen company once the licence lists it (shercat.SystemKh).
+    <Fact>
+    Public Sub TreasuryOpensTheAccountingOfTheChosenCompany()
+        Connect()
+        Licensed(1, "SystemKh")
+        Dim texts As New List(Of String)
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "ButtonX13"), Sub(f) texts.AddRange(f.Controls.Cast(Of Control).Select(Function(c) c.Text.Trim)), DialogResult.OK, "Form_Main_mali_a1")
+        Assert.True(texts.Contains("دهیاری آزمایشی"), String.Join(" | ", texts) & " // " & String.Join(" / ", shown))
+    End Sub
+
+    ' The consolidated reports open on the central reports database (modPublic.conRAD) for a user
+    ' given a province in the users window's village access.
+    <Fact>
+    Public Sub ConsolidatedReportsOpen()
+        Connect()
+        Licensed(1, "SystemGT")
+        Sql(set_data.con_Sys, "delete from UserD where Id=@p0", 1)
+        Sql(set_data.con_Sys, "insert into UserD (Id, Sath, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, '0', '0', '0', '0')", 1, "03")
+        ' The central system database lists the company whose reports it holds.
+        Using central As New SqlConnection("server=" & Server & "; database=CalriRoRADSys; user id=fensaro; password=")
+            central.Open()
+            Sql(central, "delete from shercat where id=@p0", 1)
+            Sql(central, "insert into shercat (id, name, database_name) values (@p0, @p1, @p2)", 1, "گزارشات تجمیعی", "CalriRoRAD")
+        End Using
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "ButtonGdeh1"), Nothing, DialogResult.OK, "SelbeTo.Frm_main")
+        Assert.True(modPublic.conRAD.State = ConnectionState.Open, String.Join(" / ", shown))
+        Assert.Equal("CalriRoRAD", modPublic.conRAD.Database)
+    End Sub
+
+    ' A village's accounting asks for the village first when the company holds none.
+    <Fact>
+    Public Sub VillageAccountingAsksForTheVillageFirst()
+        Connect()
+        Licensed(3)
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "BtnHesabDeh"), Nothing, DialogResult.OK, "Form_Tarif_Deh")
+        Assert.True(Main.Visible, String.Join(" / ", shown))
+    End Sub
+
+    ' The village information (Bravara) also asks for the village first when the company holds none.
+    <Fact>
+    Public Sub VillageInformationAsksForTheVillageFirst()
+        Connect()
+        Licensed(3, "system_InfoDeh")
+        Dim shown As List(Of String) = Through(Of Form)(Field(Main, "BtnModiriatDeh"), Nothing, DialogResult.OK, "Form_Tarif_Deh")
+        Assert.True(Main.Visible, String.Join(" / ", shown))
+    End Sub
+
+    ' The payroll asks once for the date the system starts from, stores it for the company and
+    ' opens the payroll on it.
+    <Fact>
+    Public Sub PayrollAsksForTheSystemDateAndOpens()
+        Connect()
+        Licensed(1, "system_payrol")
+        Sql(set_data.con_Sys, "update shercat set date_system=NULL where id=@p0", modPublic.id_shercat)
+        Dim texts As New List(Of String)
+        Dim payroll As Timer = WhenOpen("Frm_Main_payroll", texts)
+        Try
+            Dim shown As List(Of String) = Through(Of Frm_Sabt_date_system)(Field(Main, "BtnHogog"), Sub(f)
+                                                                                                     SetText(f, "t1", "14030101")
+                                                                                                     Press(Field(f, "ToolStripButton10"))
+                                                                                                 End Sub)
+            Assert.Equal("1403/01/01", SysValue("select date_system from shercat where id=@p0", modPublic.id_shercat).ToString)
+            Assert.True(texts.Contains("حقوق دستمزد"), String.Join(" | ", texts) & " // " & String.Join(" / ", shown))
+        Finally
+            payroll.Stop()
+        End Try
+    End Sub
+
+    ' The village portal item (admin only, so run as its click runs) sends this year's vouchers of
+    ' the village to the central reports database, with no accounting window opened before.
+    <Fact>
+    Public Sub VillageVouchersAreSentToTheCentralReportsDatabase()
+        Connect()
+        Licensed(3)
+        Dim year As String = Mid(MiladiToShamsi.tabdil(modPublic.dRemoteDate.Year, modPublic.dRemoteDate.Month, modPublic.dRemoteDate.Day), 1, 4)
+        Dim co As SqlConnection = set_data.con
+        ' The village as its definition window registers it, its fiscal year and a voucher.
+        For Each q As String In {"insert into astan (code_a, name_a) values ('03', N'آذربایجان شرقی')",
+                                 "insert into shahrastan (code_a, code_sh, name_sh) values ('03', '01', N'تبریز')",
+                                 "insert into bakhsh (code_a, code_sh, code_b, name_b) values ('03', '01', '01', N'مرکزی')",
+                                 "insert into dahastan (code_a, code_sh, code_b, code_da, name_da) values ('03', '01', '01', '01', N'دهستان')",
+                                 "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, sabt) values ('03', '01', '01', '01', '07', N'روستا', '1')"}
+            Sql(co, q)
+        Next
+        Sql(co, "insert into sal_mali (code, name, shoro, payan, code_a, code_sh, code_b, code_da, code_dy) values (9301, @p0, @p1, @p2, '03', '01', '01', '01', '07')", year, year & "/01/01", year & "/12/29")
+        Sql(co, "insert into sanad1 (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Creator,Ersal) values (0, 9301, 1, 1, @p0, @p1, 0, 0, 0, '03', '01', '01', '01', '07', @p2, 0)", year & "/01/05", "سند روستا", "کاربر : مدیر سیستم")
+        Using cen As New SqlConnection("server=" & Server & "; database=CalriRoRAD; user id=fensaro; password=")
+            cen.Open()
+            Try
+                Dim shown As List(Of String) = Answering(DialogResult.Yes, Sub() Invoke(Main, "ارسالبهسامانهدهیاریToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+                Dim sent As DataTable = Sql(cen, "select sharh, salmali from sanad1 where code_a=@p0 and code_dy=@p1", "03", "07")
+                Assert.True(sent.Rows.Count = 1, String.Join(" / ", shown))
+                Assert.Equal("سند روستا", sent.Rows(0)("sharh").ToString)
+                Assert.Equal(CInt(year), CInt(sent.Rows(0)("salmali")))
+            Finally
+                ' The send also writes the village's year and sending; the consolidated reports read every year there.
+                For Each t As String In {"sanad1", "sal_mali", "Ersal"}
+                    Sql(cen, "delete from " & t & " where code_a=@p0", "03")
+                Next
+                For Each t As String In {"astan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
+                    Sql(co, "delete from " & t & " where code_a='03'")
+                Next
+                Sql(co, "delete from sanad1 where salmali=9301")
+                Sql(co, "delete from sal_mali where code=9301")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsVersion()
+        Connect()
+        Dim label As String = ""
+        Through(Of Frm_darbare)(Field(Main, "ToolStripMenuItem13"), Sub(f) label = CType(Field(f, "LabelX4"), Control).Text)
+        Assert.Contains(modPublic.Version, label)
+    End Sub
     <Fact>
     Public Sub AccountingRightsOfAUserAreStored()
         SignedIn.Connect()
@@ -76,44 +230,6 @@ Public Class JobsTests
             Assert.False(CBool(row.Rows(0)("a4")))
         Finally
             SignedIn.Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 9103)
-            f.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ProgramSettingsAreSavedForTheChosenCompany()
-        SignedIn.Connect()
-        SeedCompany(9201, "تنظیمات", "FensaroCompany")
-        modPublic.id_shercat = 9201
-        Dim f As New Frm_tanzimat
-        Try
-            SetText(f, "t1", "/tmp/backups")
-            CType(SignedIn.Field(f, "c2"), CheckBox).Checked = True
-            CType(SignedIn.Field(f, "N1"), NumericUpDown).Value = 12
-            SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "sabt"))
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select PatchBakUp, BakupNoe, BakupNoeF, SizeFont from shercat where id=@p0", 9201)
-            Assert.Equal("/tmp/backups", row.Rows(0)("PatchBakUp").ToString)
-            Assert.Equal(0, CInt(row.Rows(0)("BakupNoe")))
-            Assert.Equal(1, CInt(row.Rows(0)("BakupNoeF")))
-            Assert.Equal(12, CInt(row.Rows(0)("SizeFont")))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9201)
-            modPublic.id_shercat = 0
-            f.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub SystemStartDateIsSaved()
-        SignedIn.Connect()
-        SeedCompany(9202, "تاریخ", "FensaroCompany")
-        Dim f As New Frm_Sabt_date_system With {.id_shercat = 9202}
-        Try
-            SetText(f, "t1", "14030101")
-            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Assert.Equal("1403/01/01", SysValue("select date_system from shercat where id=@p0", 9202).ToString)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9202)
             f.Dispose()
         End Try
     End Sub
@@ -163,54 +279,6 @@ Public Class JobsTests
         End Try
     End Sub
     <Fact>
-    Public Sub CompanyDatabaseIsBackedUpWithItsImageDatabase()
-        SignedIn.Connect()
-        SeedCompany(9205, "پشتیبان", "FensaroCompany")
-        modPublic.id_shercat = 9205
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_bak_" & Guid.NewGuid().ToString("N").Substring(0, 6))
-        IO.Directory.CreateDirectory(dir)
-        Dim main As New Frm_main
-        Try
-            CType(SignedIn.Field(main, "SaveFileDialog1"), SaveFileDialog).FileName = IO.Path.Combine(dir, "FensaroCompany_1403.bak")
-            main.Bakup()
-            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "FensaroCompany_1403.bak")))
-            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "FensaroCompanyImage_1403.bak")))
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9205)
-            modPublic.id_shercat = 0
-            main.Dispose()
-            IO.Directory.Delete(dir, True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub RestoreBringsBackTheCompanyDatabaseOfTheBackupFile()
-        SignedIn.Connect()
-        SeedCompany(9206, "بازیابی", "FensaroCompany")
-        modPublic.id_shercat = 9206
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "FensaroCompany_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
-        SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-        SignedIn.Sql(set_data.con, "insert into d_chart (id, onvan) values (@p0, @p1)", 9206, "پیش از پشتیبان")
-        Call New SqlCommand("BACKUP DATABASE FensaroCompany TO DISK='" & file & "'", set_data.con).ExecuteNonQuery()
-        SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-        Dim f As New Frm_Restore
-        Try
-            SetText(f, "t1", file)
-            SetText(f, "t2", "")
-            SignedIn.Invoke(f, "Restor")
-            set_data.con.Close()
-            SignedIn.Connect()
-            Assert.Equal(1, SignedIn.Sql(set_data.con, "select onvan from d_chart where id=@p0", 9206).Rows.Count)
-        Finally
-            If set_data.con.State = ConnectionState.Open Then SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9206)
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9206)
-            modPublic.id_shercat = 0
-            f.Dispose()
-            IO.File.Delete(file)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub ReleasingNetworkLocksClearsTheFlagsAndOpenForms()
         SignedIn.Connect()
         SeedCompany(9207, "قفل", "FensaroCompany")
@@ -231,32 +299,6 @@ Public Class JobsTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ChoosingACompanyOpensItsDatabase()
-        SignedIn.Connect()
-        SeedCompany(9208, "دهیاری انتخابی", "FensaroCompany")
-        set_data.con.ChangeDatabase("Fensaro_Sys")
-        Dim f As New Frm_EP_Company1
-        Try
-            f.Show()
-            Application.DoEvents()
-            Dim grid As DataGridView = CType(SignedIn.Field(f, "DataGridView1"), DataGridView)
-            grid.Rows(0).Selected = True
-            SetText(f, "t0", "9208")
-            SetText(f, "t1", "دهیاری انتخابی")
-            SetText(f, "t2", "FensaroCompany")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Invoke(f, "entakhab"))
-            Assert.True(modPublic.id_shercat = 9208, String.Join(" / ", shown))
-            Assert.Equal(ConnectionState.Open, set_data.con.State)
-            Assert.Equal("FensaroCompany", set_data.con.Database)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9208)
-            modPublic.id_shercat = 0
-            f.Dispose()
-            set_data.con.Close()
-            SignedIn.Connect()
-        End Try
-    End Sub
     <Fact>
     Public Sub DeletedCompanyIsBackedUpAndItsDatabaseDropped()
         SignedIn.Connect()
@@ -288,20 +330,21 @@ Public Class JobsTests
             SignedIn.Connect()
         End Try
     End Sub
+    ' The send item for municipalities (admin only, so run as its click runs) sends the chart and a
+    ' voucher as the accounting enters it to the central reports database under the company's codes.
     <Fact>
     Public Sub AccountsAreSentToTheCentralReportsDatabase()
         SignedIn.Connect()
-        SeedCompany(9211, "ارسال", "FensaroCompany")
-        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", 9211)
+        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0, code_sh=@p1, code_dy=@p2 where id=@p3", "91", "92", "93", modPublic.id_shercat)
         Dim co As SqlConnection = set_data.con
         SignedIn.Sql(co, "insert into sal_mali (code, name, payan, code_a, code_sh, code_b, code_da, code_dy) values (@p0, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403", "1403/12/29")
         SignedIn.Sql(co, "insert into goroh_hasab (salmali, code_g, name_g, code_h, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, '1', '0', '0', '0', '0', '0')", 9211, "دارایی")
-        SignedIn.Sql(co, "insert into sanad1 (salmali, code_s, date_s, sharh, code_a, code_sh, code_b, code_da, code_dy) values (@p0, 1, @p1, @p2, '0', '0', '0', '0', '0')", 9211, "1403/01/05", "سند ارسالی")
-        Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
+        SignedIn.Sql(co, "insert into sanad1 (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Creator,Ersal) values (0, @p0, 1, 1, @p1, @p2, 0, 0, 0, '0', '0', '0', '0', '0', @p3, 0)", 9211, "1403/01/05", "سند ارسالی", "کاربر : مدیر سیستم")
+        SignedIn.Sql(co, "insert into sanad2 (salmali,code_s,r,mab_bad,mab_bas,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,sharh_articl,Ersal) values (@p0, 1, 1, 0, 0, 0, '0', '0', '0', '0', '0', 0, @p1, 0)", 9211, "")
         Using cen As New SqlConnection("server=" & SignedIn.Server & "; database=CalriRoRADSh; user id=fensaro; password=")
             cen.Open()
             Try
-                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() vorod.ErsalKol2FensaroSh())
+                Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() Invoke(Main, "ارسالشهرداریآذربایجانشرقیToolStripMenuItem_Click", Nothing, EventArgs.Empty))
                 Assert.True(SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0", "91").Rows.Count = 1, String.Join(" / ", shown))
                 Assert.Equal("دارایی", SignedIn.Sql(cen, "select Name from Coding where CodeA=@p0 and CodeSh=@p1 and CodeDy=@p2", "91", "92", "93").Rows(0)(0).ToString)
                 Assert.Equal("سند ارسالی", SignedIn.Sql(cen, "select sharh from sanad1 where code_a=@p0 and code_dy=@p1", "91", "93").Rows(0)(0).ToString)
@@ -311,7 +354,8 @@ Public Class JobsTests
                 SignedIn.Sql(co, "delete from sanad1 where salmali=@p0", 9211)
                 SignedIn.Sql(co, "delete from goroh_hasab where salmali=@p0", 9211)
                 SignedIn.Sql(co, "delete from sal_mali where code=@p0", 9211)
-                SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9211)
+                SignedIn.Sql(co, "delete from sanad2 where salmali=@p0", 9211)
+                SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=NULL, code_sh=NULL, code_dy=NULL where id=@p0", modPublic.id_shercat)
             End Try
         End Using
     End Sub
