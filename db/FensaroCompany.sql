@@ -2930,31 +2930,31 @@ CREATE TABLE [dbo].[p_Ev_Anvae_Hokm] (
 GO
 
 CREATE TABLE [dbo].[p_Ev_Etelaate_Mahane] (
-    [code_p] nvarchar(20) NULL,
-    [sh_hokm] nvarchar(50) NULL,
-    [olaviat] nvarchar(50) NULL,
     [code_estakhdam] int NULL,
     [sal_jari] int NULL,
     [mah_jari] int NULL,
-    [noe] smallint NULL,
+    [code_p] nvarchar(20) NULL,
+    [noe] nvarchar(50) NULL,
     [name] nvarchar(200) NULL,
-    [code_makhfi] nvarchar(50) NULL,
     [magdar] numeric(18, 0) NULL,
     [moavage] nvarchar(50) NULL,
+    [sh_hokm] nvarchar(50) NULL,
+    [code_makhfi] nvarchar(50) NULL,
+    [sal_ejra] nvarchar(50) NULL,
+    [mah_ejra] nvarchar(50) NULL,
+    [olaviat] nvarchar(50) NULL,
     [Sabt] bit NULL,
     [flag] bit NULL,
+    [sal_moaser] nvarchar(50) NULL,
+    [mah_moaser] nvarchar(50) NULL,
+    [magdar_aslahi] nvarchar(50) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
     [code_b] char(10) NULL,
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
-    [sal_moaser] nvarchar(50) NULL,
-    [mah_moaser] nvarchar(50) NULL,
     [olaviatM] int NULL DEFAULT ((0)),
-    [sal_ejra] nvarchar(50) NULL,
-    [mah_ejra] nvarchar(50) NULL,
-    [magdar_aslahi] nvarchar(50) NULL,
-    [MohasebeMoavage] nvarchar(50) NULL
+    [MohasebeMoavage] nvarchar(50) NULL DEFAULT ('True')
 )
 GO
 

@@ -189,7 +189,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             ShowMessage(1, " برای ماه فوق حقوق محاسبه شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        F_Frm_Ev_Etelaate_MahaneCopy.ShowDialog()
+        F_Frm_Ev_Etelaate_MahaneCopy1.ShowDialog()
 
 
     End Sub

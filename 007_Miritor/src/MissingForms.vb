@@ -183,10 +183,3 @@ Public Class F1_Frm_Av_Vam
         Text = "وام"
     End Sub
 End Class
-
-Public Class F_Frm_Ev_Etelaate_MahaneCopy
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "کپی اطلاعات ماهانه"
-    End Sub
-End Class
