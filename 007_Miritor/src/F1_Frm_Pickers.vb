@@ -33,6 +33,10 @@ Public Class F1_Frm_Picker
         Return ""
     End Function
 
+    ''' <summary>Values of the caller that the list's query names besides the organisation.</summary>
+    Protected Overridable Sub AddValues(ByVal cmd As SqlCommand)
+    End Sub
+
     ''' <summary>Hands the chosen row to the caller.</summary>
     Protected Overridable Sub Choose(ByVal code As String, ByVal name As String)
     End Sub
@@ -46,6 +50,7 @@ Public Class F1_Frm_Picker
         cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
         cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
         cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        AddValues(cmd)
         Try
             Dim da As New SqlDataAdapter(cmd)
             da.Fill(rows)

@@ -39,14 +39,6 @@ Public Class Form_Entekhabe_Hesab
     End Sub
 End Class
 
-''' <summary>Chooses a tax office.</summary>
-Public Class F1_Frm_maliat
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "شعب مالیاتی"
-    End Sub
-End Class
-
 ''' <summary>Loan payment voucher (date t2, description t7, amount t8, account t9).</summary>
 Public Class M_Frm_As_Pardakht_Vam
     Inherits PayrollDialog
@@ -98,15 +90,6 @@ Public Class G_Frm_M_ListBankMelliPasAndaz
     End Sub
 End Class
 
-''' <summary>Chooses the leave types carried over.</summary>
-Public Class F1_Frm_morakhasi_entegal
-    Inherits PayrollDialog
-    Public frm_name As String = ""
-    Public Sub New()
-        Text = "انتقال مرخصی"
-    End Sub
-End Class
-
 Public Class Update_Db
     Inherits PayrollDialog
     Public Sub New()
@@ -149,37 +132,9 @@ Public Class Frm_scanDeh
     End Sub
 End Class
 
-Public Class Frm_f1_preronel
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "پرسنل"
-    End Sub
-End Class
-
 Public Class Form_zamayem
     Inherits PayrollDialog
     Public Sub New()
         Text = "ضمائم"
-    End Sub
-End Class
-
-Public Class F1_Frm_List_item
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "آیتم ها"
-    End Sub
-End Class
-
-Public Class F1_Frm_Kargah1
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "کارگاه"
-    End Sub
-End Class
-
-Public Class F1_Frm_Av_Vam
-    Inherits PayrollDialog
-    Public Sub New()
-        Text = "وام"
     End Sub
 End Class

@@ -1,7 +1,7 @@
 Imports Miritor
 
 ' The jobs that went through windows the payroll only named: copying a column of the monthly input
-' from an earlier month.
+' from an earlier month, and the F1 pickers, which hand the chosen row to the window that asked.
 Partial Public Class PayrollTests
     ' "ورود اطلاعات ماهانه گروهی", "کپی از ماه های قبل": the normal work days typed for a person in
     ' Farvardin are copied into Ordibehesht from the grid's context menu (the copy window proposes
@@ -51,6 +51,33 @@ Partial Public Class PayrollTests
         Dim days = Function(month As Integer) Query("select magdar from p_Ev_Etelaate_Mahane where code_p=@p0 and code_dy=@p1 and sal_jari=@p2 and mah_jari=@p3 and name=N'کارکرد عادی _ روز'", code, Scope, Year, month)
         Assert.Equal(17D, CDec(days(1).Rows.Cast(Of DataRow).Single()("magdar")))
         Assert.Equal(17D, CDec(days(2).Rows.Cast(Of DataRow).Single()("magdar")))
+    End Sub
+
+    ' "لیست حقوق شخص" (side bar), F1 on its item: the picker lists the earnings of the person's pay
+    ' in the year, and the one chosen is the report's item.
+    <Fact>
+    Public Sub PickedPayItemIsTheSalaryReportsItem()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim listed As New List(Of String)
+        Dim item As String = ""
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem17")),
+                Window(Of G_Frm_M_gozaresh_Hogog2)(Sub(f)
+                                                       Field(Of Control)(f, "t2").Text = paid.Code
+                                                       Field(Of Control)(f, "t1").Text = CStr(Year)
+                                                       Field(Of ComboBox)(f, "c2").SelectedIndex = 1
+                                                       Press(f, "t4", Keys.F1)
+                                                   End Sub),
+                Window(Of F1_Frm_List_item)(Sub(picker)
+                                                Application.RaiseIdle(EventArgs.Empty)
+                                                listed.AddRange(Field(Of DataGridView)(picker, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells(0).Value & "")))
+                                                Pick(picker, "حقوق پایه")
+                                            End Sub),
+                Window(Of G_Frm_M_gozaresh_Hogog2)(Sub(f)
+                                                       item = Field(Of Control)(f, "t4").Text
+                                                       f.Close()
+                                                   End Sub))
+        Assert.Equal("حقوق پایه", item)
+        Assert.Equal({"حقوق پایه"}, listed.ToArray())
     End Sub
 
     ' "ورود اطلاعات ماهانه گروهی": the month of this year for an employment type, its staff listed;
