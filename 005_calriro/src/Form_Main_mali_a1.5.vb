@@ -151,6 +151,8 @@ Partial Public Class Form_Main_mali_a1
         Try
             copy_r = -1
             copy_code_s = 0
+            ' The budget groups of this kind first: the village views below are made from them.
+            SetTanzimatMali()
             If set_narmafzar.NoeMali <> 3 Then
                 ButtonItem43.Visible = True
                 ButtonItem45.Visible = False
@@ -177,8 +179,7 @@ Partial Public Class Form_Main_mali_a1
 
             Else
                 ' For NoeMali 3, the revenue and expense views use groups '6' and '7' instead
-                ' of '7' and '8'. This matches the CodeGDaramad / CodeGHazine values set
-                ' further down.
+                ' of '7' and '8', the CodeGDaramad / CodeGHazine values SetTanzimatMali gave.
                 ButtonItem43.Visible = True
                 ButtonItem45.Visible = True
                 ButtonItem46.Visible = True

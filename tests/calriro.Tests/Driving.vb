@@ -19,10 +19,14 @@ Module Driving
         Return f
     End Function
 
-    ''' <summary>Closes the window and gives the tests back the year SignedIn chose; the window's year goes.</summary>
+    ''' <summary>
+    ''' Closes the window and gives the tests back the year and company SignedIn chose (a village entry's
+    ''' window takes the one registered village's codes and name at its start); the window's year goes.
+    ''' </summary>
     Sub Leave(f As Form)
         f.Close()
         f.Dispose()
+        Organisation()
         Exec("delete from sal_mali where code=@y and code_dy='0'", args:={"@y", Year})
         set_data.id_salmali = Year
         set_data.salmali = Sal
@@ -45,22 +49,16 @@ Module Driving
                                 Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
                                 For Each line In lines
                                     If grid.Rows(0).Cells(1).Value & "" <> "" Then Click(Item(f, "ToolStripMenuItem1"))
-                                    Typing(grid, 0, 1, line(0))
-                                    Typing(grid, 0, CInt(line(1)), line(2))
+                                    grid.CurrentCell = grid.Rows(0).Cells(1)
+                                    Typing(grid, line(0))
+                                    grid.CurrentCell = grid.Rows(0).Cells(CInt(line(1)))
+                                    Typing(grid, line(2))
                                 Next
                                 Click(Item(f, "SaveToolStripButton"))
                             End Sub)
         If seen IsNot Nothing Then seen.AddRange(shown)
         Return code_s
     End Function
-
-    ' A cell typed as a person does: the cell is entered, edited and left.
-    Private Sub Typing(grid As DataGridView, row As Integer, cell As Integer, text As String)
-        grid.CurrentCell = grid.Rows(row).Cells(cell)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.EndEdit()
-    End Sub
 
     ''' <summary>A menu or side-bar item of a window, by its name.</summary>
     Function Item(f As Form, name As String) As Object

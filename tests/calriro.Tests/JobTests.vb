@@ -284,13 +284,7 @@ Public Class JobTests
     ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
     Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
-                Sub(p)
-                    Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
-                    Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = code_h)
-                    Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(0, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
-                    grid.CurrentCell = row.Cells(0)
-                    Click(Item(p, "ToolStripButton1"))
-                End Sub)
+                Sub(p) AccountingWindow.Picking(p, code_h))
     End Sub
 
     ' --- books and reports ---
@@ -353,7 +347,7 @@ Public Class JobTests
         Dim dir As String = Path.Combine(Path.GetTempPath(), "calriro-export-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Exec("delete from dehyari where code_dy='T9'; delete from sal_mali where code_dy='T9'; delete from tafsili_hasab where code_dy='T9'; delete from budje_pishnahadi_hazineomrani_manabetamin where code_dy='T9'")
-        Exec("insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt) values ('0','0','0','0','T9',N'دهیاری آزمون',1)")
+        Exec("insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,Sabt) values ('0','0','0','0','T9',N'دهیاری نمونه آزمون',1)")
         Exec("insert into sal_mali (code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values (9004,N'1403',@s,@p,'0','0','0','0','T9')", args:={"@s", Sal & "/01/01", "@p", Sal & "/12/29"})
         Exec("insert into tafsili_hasab (salmali,code_g,code_k,code_m,code_t,name_t,code_h,code_a,code_sh,code_b,code_da,code_dy) values (9004,8,3,1,1,N'آسفالت معابر','80301001','0','0','0','0','T9')")
         Exec("insert into budje_pishnahadi_hazineomrani_manabetamin (salmali,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy,ms_manbae_tamin,ms_etabar_pishnahadi,pi_etabar_pishnahadi) values (9004,8,3,1,1,'0','0','0','0','T9',N'دولتی',2000000,1500000)")
@@ -376,7 +370,7 @@ Public Class JobTests
             timer.Start()
             Ctl(Of Button)(f, "Button1").PerformClick()
             timer.Stop()
-            Dim file As String = Path.Combine(dir, "آزمون - بودجه مصوب عمران روستایی سال " & Sal & ".xlsx")
+            Dim file As String = Path.Combine(dir, "نمونه آزمون - بودجه مصوب عمران روستایی سال " & Sal & ".xlsx")
             Assert.True(IO.File.Exists(file), String.Join(" / ", seen) & ": " & String.Join(", ", Directory.GetFiles(dir)))
             Dim sheet As Object = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(file).Sheets(1)
             Assert.Equal({"80301001", "آسفالت معابر", "0", "0", "1500000", "2000000"}, Enumerable.Range(1, 6).Select(Function(c) CStr(sheet.Cells(3, c).Text).Trim()).ToArray())

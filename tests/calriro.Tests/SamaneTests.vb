@@ -29,6 +29,9 @@ Public Class SamaneTests
                 set_narmafzar.NoeMali = 2
                 set_data.code = "1"
                 Leave(main)
+                ' The village window made the company's budget views its own (its start alters them by
+                ' kind); the company's window, as the person opens it again, makes them the company's.
+                Leave(MainWindow())
                 File.Delete(store)
             End Try
         End Using

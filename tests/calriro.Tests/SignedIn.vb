@@ -54,8 +54,7 @@ Module SignedIn
         set_data.name_karbar = "کاربر : test"
         ' The company chosen (Frm_EP_Company1 puts its name in the status bar), which the entry hands on.
         Fensaro.set_data.name_shercat = "شهرداری آزمون"
-        set_data.name_shercat = Fensaro.set_data.name_shercat
-        set_data.code_a = "0" : set_data.code_sh = "0" : set_data.code_b = "0" : set_data.code_da = "0" : set_data.code_dy = "0"
+        Organisation()
         set_data.id_salmali = Year
         set_data.salmali = Sal
         ' Today's Shamsi date, which the module's main window sets at its start (Form_Main_mali_a1).
@@ -67,6 +66,12 @@ Module SignedIn
         Exec("insert into Vorod_mali (code,name,ramze," & String.Join(",", cols) & ") values (1,N'test',@r," & String.Join(",", cols.Select(Function(c) "1")) & ")", sys:=True, args:={"@r", set_data.ramz})
         set_data.dtab = Query("select * from Vorod_mali where code=1", sys:=True)
         fensaro.GridBinding.Install()
+    End Sub
+
+    ''' <summary>The company the entry hands on: its name and the organisation codes of a company ('0').</summary>
+    Sub Organisation()
+        set_data.name_shercat = Fensaro.set_data.name_shercat
+        set_data.code_a = "0" : set_data.code_sh = "0" : set_data.code_b = "0" : set_data.code_da = "0" : set_data.code_dy = "0"
     End Sub
 
     Function Query(sql As String, Optional sys As Boolean = False, Optional args As Object() = Nothing) As DataTable
