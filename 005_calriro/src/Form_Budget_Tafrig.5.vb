@@ -115,10 +115,10 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = True
             rep_set.seting(rep)
             chap_samat = False
-            ' tatarikh and @date both get the trimmed t11 text, so the two always match.
+            ' tatarikh and the procedure's last date both get the trimmed t11 text, so the two always match.
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             ' @sal gets the trimmed id_salmali text, while the queries in this method use
             ' Val(id_salmali).
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
@@ -164,7 +164,7 @@ Partial Public Class Form_Budget_Tafrig
 
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -189,7 +189,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -219,7 +219,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -250,7 +250,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -294,7 +294,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -335,7 +335,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -376,7 +376,7 @@ Partial Public Class Form_Budget_Tafrig
             chap_samat = False
             rep.SetParameterValue("tarikh_gozaresh", set_data.date_roze)
             rep.SetParameterValue("tatarikh", Trim(t11.Text))
-            rep.SetParameterValue("@date", Trim(t11.Text))
+            DateParameters(rep)
             rep.SetParameterValue("@sal", Trim(set_data.id_salmali))
             rep.SetParameterValue("@code_a", set_data.code_a)
             rep.SetParameterValue("@code_da", set_data.code_da)
@@ -774,4 +774,16 @@ Partial Public Class Form_Budget_Tafrig
         End If
     End Sub
 
+    ''' <summary>
+    ''' The date of tafrig_bodje_9 and tafrig_bodje_10 in the shape Load leaves them: for NoeMali 1 from
+    ''' 1399 the span TextboxX_fensaro1 to t11, otherwise the single date t11, as print_asli1 passes them.
+    ''' </summary>
+    Private Sub DateParameters(ByVal rep As CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If set_narmafzar.NoeMali = 1 And set_data.salmali >= 1399 Then
+            rep.SetParameterValue("@dateAs", Trim(TextboxX_fensaro1.Text))
+            rep.SetParameterValue("@dateTa", Trim(t11.Text))
+        Else
+            rep.SetParameterValue("@date", Trim(t11.Text))
+        End If
+    End Sub
 End Class

@@ -54,4 +54,47 @@ Public Class ReportTests
         Dim got = lines.Rows.Cast(Of DataRow).Select(Function(r) r("code_s").ToString() & ":" & r("code_hk").ToString().Trim() & ":" & CDec(r("mab_bad")).ToString("0") & ":" & CDec(r("mab_bas")).ToString("0")).OrderBy(Function(x) x).ToArray()
         Assert.Equal({printed & ":101:7000:0", printed & ":301:0:7000"}, got)
     End Sub
+
+    ' The budget settlement's revenue comparison (form 9 of "تفریغ بودجه", previewed) of a village
+    ' from 1399 shows each revenue line's receipts of the year to the date, from the vouchers typed.
+    <Fact>
+    Public Sub RevenueSettlementShowsTheYearsReceiptsOfEachLine()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        set_narmafzar.NoeMali = 1
+        ' Unposted vouchers other tests left in the year would make the print offer to post them first.
+        Exec("delete from sanad2 where salmali=@y and code_dy='0' and code_s in (select code_s from sanad1 where salmali=@y and code_dy='0' and sabt_m=0); delete from sanad1 where salmali=@y and code_dy='0' and sabt_m=0", args:={"@y", Year})
+        Dim main = MainWindow()
+        SeedChart()
+        Account(Year, "عوارض ساختمانی", 7, 2, 1, 1)
+        Dim first, second As Integer
+        Dim lines As DataTable = Nothing
+        Dim seen As New List(Of String)
+        Try
+            first = TypedVoucher(main, "وصول عوارض", {({"101001", "5", "7000"}), ({"702001001", "6", "7000"})}, seen)
+            second = TypedVoucher(main, "وصول عوارض", {({"101001", "5", "5000"}), ({"702001001", "6", "5000"})}, seen)
+            seen.AddRange(Working(Item(main, "ButtonItem7"), "Form_Budget_Tafrig",
+                                  Sub(f)
+                                      Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                                      Press(f, "ToolStripButton4")
+                                      Ctl(Of ComboBox)(f, "c11").SelectedIndex = 4
+                                      seen.AddRange(Working(Item(f, "ToolStripButton9"), "Form_gozaresh",
+                                                            Sub(g)
+                                                                Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
+                                                                Dim grids = viewer.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Select(Function(p) p.Controls.OfType(Of DataGridView)().Single()).ToList()
+                                                                If grids.Count = 1 Then lines = CType(grids(0).DataSource, DataTable)
+                                                                seen.AddRange(viewer.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(0).Text & "=" & i.SubItems(1).Text))
+                                                            End Sub))
+                                  End Sub))
+        Finally
+            Exec("delete from sanad1 where salmali=@y and code_s in (@a,@b) and code_dy='0'; delete from sanad2 where salmali=@y and code_s in (@a,@b) and code_dy='0'", args:={"@y", Year, "@a", first, "@b", second})
+            For Each t In {"goroh_hasab", "kol_hasab", "moein_hasab", "tafsili_hasab"}
+                Exec("delete from " & t & " where salmali=@y and code_g=7 and code_dy='0'", args:={"@y", Year})
+            Next
+            Leave(main)
+            set_narmafzar.NoeMali = kind
+        End Try
+        Assert.True(lines IsNot Nothing, "no rows: " & String.Join(" / ", seen))
+        Dim got = lines.Rows.Cast(Of DataRow).Select(Function(r) r("code_h_t2").ToString().Trim() & ":" & CDec(r("jam_vosoli")).ToString("0")).ToArray()
+        Assert.True({"702001001:12000"}.SequenceEqual(got), String.Join(",", got) & " / " & String.Join(" / ", seen))
+    End Sub
 End Class
