@@ -41,6 +41,20 @@ Partial Class F_Frm_Ev_Hokm_Kosor_Kosor
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.SuspendLayout()
+        ' Each grid's columns in the order its code fills them: name, amount, date in force, then
+        ' the hidden priority, employment code and hidden code.
+        Dim grids()() As System.Windows.Forms.DataGridViewTextBoxColumn = {New System.Windows.Forms.DataGridViewTextBoxColumn() {Me.DataGridViewTextBoxColumn10, Me.DataGridViewTextBoxColumn11, Me.DataGridViewTextBoxColumn12, Me.Column2, Me.Column5, Me.Column6}, New System.Windows.Forms.DataGridViewTextBoxColumn() {Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn3, Me.DataGridViewTextBoxColumn4, Me.Column1, Me.Column3, Me.Column4}}
+        For g As Integer = 0 To 1
+            Dim headers() As String = {If(g = 0, "نام کسورات", "نام تعهدات"), "مبلغ", "تاریخ اجرا", "اولویت", "کد استخدام", "کد مخفی"}
+            For c As Integer = 0 To 5
+                grids(g)(c).HeaderText = headers(c)
+                grids(g)(c).Visible = c < 3
+            Next
+            grids(g)(0).ReadOnly = True
+            Dim grid As System.Windows.Forms.DataGridView = If(g = 0, Me.DataGridView1, Me.DataGridView2)
+            grid.AllowUserToAddRows = False
+            grid.Columns.AddRange(grids(g))
+        Next
         Dim inputs As New System.Windows.Forms.FlowLayoutPanel
         inputs.Dock = System.Windows.Forms.DockStyle.Top
         inputs.AutoSize = True

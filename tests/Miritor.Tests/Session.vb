@@ -185,10 +185,14 @@ Partial Public Class PayrollTests
                                        shot.Start()
                                    End If
                                End Sub
+        ' An error no handler of the program catches ends the run (Mono's loop would hang on it).
+        Dim uncaught As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = If(failure, e.Exception)
+        AddHandler Application.ThreadException, uncaught
         timer.Start()
         Try
             Miritor.set_data.Lode()
         Finally
+            RemoveHandler Application.ThreadException, uncaught
             timer.Stop()
             timer.Dispose()
             Answer = Function(m) DialogResult.Yes
