@@ -4,6 +4,11 @@ Partial Public Class Frm_Main_payroll
 #Region " Allgemeine Events  "
 
     Private Sub مشخصاتشهرداریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مشخصاتشهرداریToolStripMenuItem.Click
+        If NoeMali <> 3 Then
+            A_Frm_moshakhasat_shercat.ShowDialog()
+            A_Frm_moshakhasat_shercat.Dispose()
+            Exit Sub
+        End If
         set_data.Lode()
     End Sub
 
@@ -108,7 +113,7 @@ Partial Public Class Frm_Main_payroll
         F_Frm_Ev_Anvae_Hokm.ShowDialog()
         F_Frm_Ev_Anvae_Hokm.Dispose()
     End Sub
-    Private Sub حکمانفرادیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles حکمانفرادیToolStripMenuItem.Click
+    Private Sub حکمانفرادیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles حکمانفرادیToolStripMenuItem.Click, ButtonItem21.Click
         SetNoeNarmafzar()
         F_Frm_Ev_Ahkam.ShowDialog()
         F_Frm_Ev_Ahkam.Dispose()

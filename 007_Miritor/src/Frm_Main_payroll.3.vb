@@ -24,7 +24,7 @@ Partial Public Class Frm_Main_payroll
             ' The bank codes differ by edition: 11 and 2 here, 12 and 0 when NoeMali is 3.
             code_k_bank = 11
             code_m_bank = 2
-            مشخصاتشهرداریToolStripMenuItem.Visible = False
+            مشخصاتشهرداریToolStripMenuItem.Text = "مشخصات شهرداری"
             sazeman.Visible = True
             حکمماموریتToolStripMenuItem.Visible = True
             A_Frm_Etelaate_Maliat.TDeh.Visible = False

@@ -249,7 +249,7 @@ out:
 
     End Sub
 
-    Private Sub سندپرداختعلیالحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندپرداختعلیالحسابToolStripMenuItem.Click
+    Private Sub سندپرداختعلیالحسابToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندپرداختعلیالحسابToolStripMenuItem.Click, pardakhteBinemah.Click, پرداختبینماهToolStripMenuItem.Click
         setNoeNarmafzar()
         M_Frm_As_Pardakht_alalhasab.ShowDialog()
         M_Frm_As_Pardakht_alalhasab.Dispose()
@@ -284,7 +284,7 @@ out:
 
     End Sub
 
-    Private Sub گزارشمعوقهحقوقToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گزارشمعوقهحقوقToolStripMenuItem.Click
+    Private Sub گزارشمعوقهحقوقToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گزارشمعوقهحقوقToolStripMenuItem.Click, محاسبهمعوقهToolStripMenuItem.Click
         Try
             setNoeNarmafzar()
             G_Frm_M_Mohasebe_moavage.ShowDialog()
@@ -359,19 +359,19 @@ out:
 
     End Sub
 
-    Private Sub pardakhteMaliat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteMaliat.Click
+    Private Sub pardakhteMaliat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteMaliat.Click, پرداختمالیاتToolStripMenuItem.Click
         setNoeNarmafzar()
         Form_P_Pardakhte_Maliat.ShowDialog()
 
     End Sub
 
-    Private Sub pardakhteBime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteBime.Click
+    Private Sub pardakhteBime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pardakhteBime.Click, پرداختبیمهToolStripMenuItem.Click
         setNoeNarmafzar()
         Form_P_Pardakhte_Bime.ShowDialog()
 
     End Sub
 
-    Private Sub ButtonItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem25.Click
+    Private Sub ButtonItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem25.Click, ButtonItem24.Click
         setNoeNarmafzar()
         G_Frm_M_ListMaliyat.ShowDialog()
     End Sub
@@ -407,7 +407,7 @@ out:
 
     End Sub
 
-    Private Sub وروداطلاعاتماهانهگروهیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles وروداطلاعاتماهانهگروهیToolStripMenuItem.Click
+    Private Sub وروداطلاعاتماهانهگروهیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles وروداطلاعاتماهانهگروهیToolStripMenuItem.Click, ButtonItem20.Click
         setNoeNarmafzar()
         F_Frm_Ev_Etelaate_Mahane2.ShowDialog()
         F_Frm_Ev_Etelaate_Mahane2.Dispose()
@@ -524,7 +524,7 @@ out:
 
     End Sub
 
-    Private Sub سندپرداختمزایاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندپرداختمزایاToolStripMenuItem.Click
+    Private Sub سندپرداختمزایاToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles سندپرداختمزایاToolStripMenuItem.Click, pardakhteEydi.Click, پرداختعیدیToolStripMenuItem.Click
         setNoeNarmafzar()
         M_Frm_As_Pardakht_Hogog1.ShowDialog()
         M_Frm_As_Pardakht_Hogog1.Dispose()

@@ -167,4 +167,16 @@ Partial Public Class Frm_Main_payroll
     ''' Starts at 0, like p.
     ''' </summary>
     Private ia As Integer
+
+    Private Sub ButtonItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem15.Click
+        setNoeNarmafzar()
+        Form_amalkard_karbar.ShowDialog()
+        Form_amalkard_karbar.Dispose()
+    End Sub
+
+    Private Sub حکمگروهیToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles حکمگروهیToolStripMenuItem.Click
+        setNoeNarmafzar()
+        K_Frm_Ahkam.ShowDialog()
+        K_Frm_Ahkam.Dispose()
+    End Sub
 End Class
