@@ -124,6 +124,23 @@ Partial Public Class PayrollTests
         Assert.True(opened)
     End Sub
 
+    ' "احکام پرسنل" (side bar): the paid person's decrees, as their decree was issued: its type,
+    ' the day it is in force from, and the employment type.
+    <Fact>
+    Public Sub PersonnelDecreesListThePersonsDecree()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim shown As New List(Of String)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem21")),
+                Window(Of F_Frm_Ev_Ahkam)(Sub(f)
+                                              ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 2, paid.Code)
+                                              For Each row As DataGridViewRow In Field(Of DataGridView)(f, "DataGridView2").Rows
+                                                  shown.Add(String.Join(" ", {0, 3, 4}.Select(Function(i) Trim(row.Cells(i).Value & ""))))
+                                              Next
+                                              f.Close()
+                                          End Sub))
+        Assert.Equal({"حکم استخدام " & Year & "/01/01 " & paid.TypeName}, shown.ToArray())
+    End Sub
+
     <Fact>
     Public Sub LoanTypeIsSaved()
         SignIn()
