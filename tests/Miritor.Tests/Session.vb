@@ -59,7 +59,10 @@ Partial Public Class PayrollTests
     ' The fiscal years of the council: the payroll's year form makes them only after reading the
     ' coding workbook through ACE OLE DB, which Mono lacks, and checking the licence's seat count.
     Private Shared Sub Register()
-        ' SabtAvamaeHogog: the vendor lets the company define its own pay elements.
+        ' SabtAvamaeHogog: the vendor lets the company define its own pay elements. The payroll
+        ' refuses to save them while any company of the system lacks it, so the companies the
+        ' other parts' tests made go first: this system holds the one company.
+        Exec(Fensaro.set_data.con_Sys, "delete from shercat")
         Exec(Fensaro.set_data.con_Sys, "insert into shercat(id,name,database_name,flag,sabt,code_a,code_sh,code_dy,date_system,SabtAvamaeHogog) values(1,N'شرکت آزمون','FensaroCompany',0,1,'0','0',@p0,@p1,1)", Scope, Year & "/01/01")
         ' The version the sign-in stamps on a new company (Frm_vorod.4.vb).
         Query("insert into Soft_Version(version) values('1403008')")
