@@ -58,6 +58,8 @@ CREATE TABLE [dbo].[shercat] (
     [NomayeshMandeDarphish] int NULL DEFAULT ((0)),
     [system_mali_shahrdari] varbinary(max) NULL,
     [SabtAvamaeHogog] int NULL DEFAULT ((0)),
+    -- "1": purchase requests carry the accounts their warehouse receipts post to (Fensaro.set_data.SabtDarkhatKharid).
+    [SabtDarkhatKharid] int NULL DEFAULT ((0)),
     [TedadKol] nvarchar(50) NULL,
     [TedadMoein] nvarchar(50) NULL,
     [TedadT1] nvarchar(50) NULL,

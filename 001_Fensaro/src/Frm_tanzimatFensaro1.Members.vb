@@ -24,6 +24,9 @@ Partial Public Class Frm_tanzimatFensaro1
             set_narmafzar.SystemPay = Flag(r, "SystemPay") = "1"
             set_narmafzar.SystemGT = Flag(r, "SystemGT") = "1"
             set_narmafzar.SystemKh = Flag(r, "SystemKh") = "1"
+            ' A plain option: "1" when purchase requests carry the accounts their receipts post to
+            ' (the warehouse's purchase-request item then opens Form_DarkhastKharid1).
+            set_data.SabtDarkhatKharid = If(r.Table.Columns.Contains("SabtDarkhatKharid"), r("SabtDarkhatKharid").ToString.Trim, "")
             c1.Checked = set_narmafzar.system_daryaft
             set_data.DatePoshtibani = Flag(r, "TDP")
             ' saveTDG keeps the activation date's digits reversed ("1403/02/19" as "91200341").

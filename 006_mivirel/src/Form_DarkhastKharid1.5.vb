@@ -72,11 +72,11 @@ Partial Public Class Form_DarkhastKharid1
                             ' The picker returns its result through these shared values. They are
                             ' zeroed first, so code_g > 0 afterwards means a selection was made,
                             ' and a cancelled dialog leaves the row unchanged.
-                            id_salmali = CInt(codesalmali)
-                            code_h = ""
-                            name_h = ""
-                            code_v = ""
-                            name_v = ""
+                            set_data.id_salmali = CInt(codesalmali)
+                            set_data.code_h = ""
+                            set_data.name_h = ""
+                            set_data.code_v = ""
+                            set_data.name_v = ""
                             set_data.code_g = 0
                             set_data.code_k = 0
                             set_data.code_m = 0
@@ -84,11 +84,11 @@ Partial Public Class Form_DarkhastKharid1
                             set_data.code_t2 = 0
                             set_data.code_v1 = 0
                             set_data.code_v2 = 0
-                            code_a = 0
-                            code_da = 0
-                            code_dy = 0
-                            code_sh = 0
-                            code_b = 0
+                            set_data.code_a = 0
+                            set_data.code_da = 0
+                            set_data.code_dy = 0
+                            set_data.code_sh = 0
+                            set_data.code_b = 0
                             fasl.noe = 111
                             ' Cost column: the picker is limited to accounts with code_g = 8.
                             fasl.NoeُShart = " and  code_g=8   "
@@ -99,7 +99,7 @@ Partial Public Class Form_DarkhastKharid1
                             ' 43–45; the other picker columns use 22–28/46–48, 29–35/49–51 and
                             ' 36–42/52–54.
                             If set_data.code_g > 0 Then
-                                DataGridView1.CurrentCell.Value = code_h
+                                DataGridView1.CurrentCell.Value = set_data.code_h
                                 DataGridView1.CurrentRow.Cells(15).Value = set_data.code_g
                                 DataGridView1.CurrentRow.Cells(16).Value = set_data.code_k
                                 DataGridView1.CurrentRow.Cells(17).Value = set_data.code_m
@@ -107,9 +107,9 @@ Partial Public Class Form_DarkhastKharid1
                                 DataGridView1.CurrentRow.Cells(19).Value = set_data.code_t2
                                 DataGridView1.CurrentRow.Cells(20).Value = set_data.code_v1
                                 DataGridView1.CurrentRow.Cells(21).Value = set_data.code_v2
-                                DataGridView1.CurrentRow.Cells(43).Value = code_m1
-                                DataGridView1.CurrentRow.Cells(44).Value = code_m2
-                                DataGridView1.CurrentRow.Cells(45).Value = code_m3
+                                DataGridView1.CurrentRow.Cells(43).Value = set_data.code_m1
+                                DataGridView1.CurrentRow.Cells(44).Value = set_data.code_m2
+                                DataGridView1.CurrentRow.Cells(45).Value = set_data.code_m3
                                 sabt2()
                                 entermoshakhasat()
                             End If
@@ -119,11 +119,11 @@ Partial Public Class Form_DarkhastKharid1
 
                             Dim fasl As New Form_entakhab_hasab_pardakht
 
-                            id_salmali = CInt(codesalmali)
-                            code_h = ""
-                            name_h = ""
-                            code_v = ""
-                            name_v = ""
+                            set_data.id_salmali = CInt(codesalmali)
+                            set_data.code_h = ""
+                            set_data.name_h = ""
+                            set_data.code_v = ""
+                            set_data.name_v = ""
                             set_data.code_g = 0
                             set_data.code_k = 0
                             set_data.code_m = 0
@@ -131,11 +131,11 @@ Partial Public Class Form_DarkhastKharid1
                             set_data.code_t2 = 0
                             set_data.code_v1 = 0
                             set_data.code_v2 = 0
-                            code_a = 0
-                            code_da = 0
-                            code_dy = 0
-                            code_sh = 0
-                            code_b = 0
+                            set_data.code_a = 0
+                            set_data.code_da = 0
+                            set_data.code_dy = 0
+                            set_data.code_sh = 0
+                            set_data.code_b = 0
                             fasl.noe = 112
                             ' Payer column: the picker is limited to code_g = 1, code_k = 11 and
                             ' code_m 2 or 3.
@@ -143,7 +143,7 @@ Partial Public Class Form_DarkhastKharid1
                             fasl.ShowDialog()
 
                             If set_data.code_g > 0 Then
-                                DataGridView1.CurrentCell.Value = code_h
+                                DataGridView1.CurrentCell.Value = set_data.code_h
                                 DataGridView1.CurrentRow.Cells(22).Value = set_data.code_g
                                 DataGridView1.CurrentRow.Cells(23).Value = set_data.code_k
                                 DataGridView1.CurrentRow.Cells(24).Value = set_data.code_m
@@ -151,9 +151,9 @@ Partial Public Class Form_DarkhastKharid1
                                 DataGridView1.CurrentRow.Cells(26).Value = set_data.code_t2
                                 DataGridView1.CurrentRow.Cells(27).Value = set_data.code_v1
                                 DataGridView1.CurrentRow.Cells(28).Value = set_data.code_v2
-                                DataGridView1.CurrentRow.Cells(46).Value = code_m1
-                                DataGridView1.CurrentRow.Cells(47).Value = code_m2
-                                DataGridView1.CurrentRow.Cells(48).Value = code_m3
+                                DataGridView1.CurrentRow.Cells(46).Value = set_data.code_m1
+                                DataGridView1.CurrentRow.Cells(47).Value = set_data.code_m2
+                                DataGridView1.CurrentRow.Cells(48).Value = set_data.code_m3
                                 sabt2()
                                 entermoshakhasat()
                             End If
@@ -171,11 +171,11 @@ Partial Public Class Form_DarkhastKharid1
                             If kalaamval.Rows.Count > 0 Then
 
                                 Dim fasl As New Form_entakhab_hasab_pardakht
-                                id_salmali = CInt(codesalmali)
-                                code_h = ""
-                                name_h = ""
-                                code_v = ""
-                                name_v = ""
+                                set_data.id_salmali = CInt(codesalmali)
+                                set_data.code_h = ""
+                                set_data.name_h = ""
+                                set_data.code_v = ""
+                                set_data.name_v = ""
                                 set_data.code_g = 0
                                 set_data.code_k = 0
                                 set_data.code_m = 0
@@ -183,17 +183,17 @@ Partial Public Class Form_DarkhastKharid1
                                 set_data.code_t2 = 0
                                 set_data.code_v1 = 0
                                 set_data.code_v2 = 0
-                                code_a = 0
-                                code_da = 0
-                                code_dy = 0
-                                code_sh = 0
-                                code_b = 0
+                                set_data.code_a = 0
+                                set_data.code_da = 0
+                                set_data.code_dy = 0
+                                set_data.code_sh = 0
+                                set_data.code_b = 0
                                 fasl.noe = 113
                                 fasl.NoeُShart = " and  code_g=9   "
                                 fasl.ShowDialog()
 
                                 If set_data.code_g > 0 Then
-                                    DataGridView1.CurrentCell.Value = code_h
+                                    DataGridView1.CurrentCell.Value = set_data.code_h
                                     DataGridView1.CurrentRow.Cells(29).Value = set_data.code_g
                                     DataGridView1.CurrentRow.Cells(30).Value = set_data.code_k
                                     DataGridView1.CurrentRow.Cells(31).Value = set_data.code_m
@@ -201,9 +201,9 @@ Partial Public Class Form_DarkhastKharid1
                                     DataGridView1.CurrentRow.Cells(33).Value = set_data.code_t2
                                     DataGridView1.CurrentRow.Cells(34).Value = set_data.code_v1
                                     DataGridView1.CurrentRow.Cells(35).Value = set_data.code_v2
-                                    DataGridView1.CurrentRow.Cells(49).Value = code_m1
-                                    DataGridView1.CurrentRow.Cells(50).Value = code_m2
-                                    DataGridView1.CurrentRow.Cells(51).Value = code_m3
+                                    DataGridView1.CurrentRow.Cells(49).Value = set_data.code_m1
+                                    DataGridView1.CurrentRow.Cells(50).Value = set_data.code_m2
+                                    DataGridView1.CurrentRow.Cells(51).Value = set_data.code_m3
                                     sabt2()
                                     entermoshakhasat()
 
@@ -224,11 +224,11 @@ Partial Public Class Form_DarkhastKharid1
                             If kalaamval.Rows.Count > 0 Then
                                 Dim fasl As New Form_entakhab_hasab_pardakht
 
-                                id_salmali = CInt(codesalmali)
-                                code_h = ""
-                                name_h = ""
-                                code_v = ""
-                                name_v = ""
+                                set_data.id_salmali = CInt(codesalmali)
+                                set_data.code_h = ""
+                                set_data.name_h = ""
+                                set_data.code_v = ""
+                                set_data.name_v = ""
                                 set_data.code_g = 0
                                 set_data.code_k = 0
                                 set_data.code_m = 0
@@ -236,17 +236,17 @@ Partial Public Class Form_DarkhastKharid1
                                 set_data.code_t2 = 0
                                 set_data.code_v1 = 0
                                 set_data.code_v2 = 0
-                                code_a = 0
-                                code_da = 0
-                                code_dy = 0
-                                code_sh = 0
-                                code_b = 0
+                                set_data.code_a = 0
+                                set_data.code_da = 0
+                                set_data.code_dy = 0
+                                set_data.code_sh = 0
+                                set_data.code_b = 0
                                 fasl.noe = 114
                                 fasl.NoeُShart = " and  code_g=9   "
                                 fasl.ShowDialog()
 
                                 If set_data.code_g > 0 Then
-                                    DataGridView1.CurrentCell.Value = code_h
+                                    DataGridView1.CurrentCell.Value = set_data.code_h
                                     DataGridView1.CurrentRow.Cells(36).Value = set_data.code_g
                                     DataGridView1.CurrentRow.Cells(37).Value = set_data.code_k
                                     DataGridView1.CurrentRow.Cells(38).Value = set_data.code_m
@@ -254,9 +254,9 @@ Partial Public Class Form_DarkhastKharid1
                                     DataGridView1.CurrentRow.Cells(40).Value = set_data.code_t2
                                     DataGridView1.CurrentRow.Cells(41).Value = set_data.code_v1
                                     DataGridView1.CurrentRow.Cells(42).Value = set_data.code_v2
-                                    DataGridView1.CurrentRow.Cells(52).Value = code_m1
-                                    DataGridView1.CurrentRow.Cells(53).Value = code_m2
-                                    DataGridView1.CurrentRow.Cells(54).Value = code_m3
+                                    DataGridView1.CurrentRow.Cells(52).Value = set_data.code_m1
+                                    DataGridView1.CurrentRow.Cells(53).Value = set_data.code_m2
+                                    DataGridView1.CurrentRow.Cells(54).Value = set_data.code_m3
                                     sabt2()
                                     entermoshakhasat()
 

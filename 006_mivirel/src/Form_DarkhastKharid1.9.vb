@@ -211,4 +211,26 @@ Partial Public Class Form_DarkhastKharid1
         Me.th.Text = Format(Val(Replace(Me.th.Text, "/", "")), "####/##/##")
         Me.th.SelectionStart = Len(Me.th.Text)
     End Sub
+
+    ''' <summary>
+    ''' F1 in the place of payment picks its account as the lines' paying column (8) does; the
+    ''' header keeps it (g1..v21, shown in tt1 and tt2) and insert2 gives it to each new line.
+    ''' </summary>
+    Private Sub tt1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tt1.KeyDown
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        Dim fasl As New calriro.Form_entakhab_hasab_pardakht
+        set_data.id_salmali = CInt(codesalmali)
+        set_data.code_g = 0
+        set_data.code_a = 0 : set_data.code_sh = 0 : set_data.code_b = 0 : set_data.code_da = 0 : set_data.code_dy = 0
+        fasl.noe = 112
+        fasl.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
+        fasl.ShowDialog()
+        If set_data.code_g > 0 Then
+            code_g = set_data.code_g : code_k = set_data.code_k : code_m = set_data.code_m : code_t1 = set_data.code_t1
+            code_t2 = set_data.code_t2 : code_v1 = set_data.code_v1 : code_v2 = set_data.code_v2
+            tt1.Text = set_data.code_h
+            tt2.Text = set_data.name_h
+            sabt1()
+        End If
+    End Sub
 End Class

@@ -406,6 +406,8 @@ Public Class Form_SabtRisidDarSanad
             End If
 
             calriro.set_data.id_salmali = codesalmali
+            ' The fiscal year's own year, which the voucher window holds the voucher's date to.
+            calriro.set_data.salmali = Val(sal)
             calriro.set_data.code_a = 0
             calriro.set_data.code_da = 0
             calriro.set_data.code_dy = 0
