@@ -34,6 +34,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             Catch ex As Exception
             End Try
         End If
+        ' "-1" (the window closed) empties it, as a number with no issue does, so that the next
+        ' showing starts a new issue (ne) rather than stop on the last one's lines.
+        If Trim(TextBox1.Text) = "-1" Then sar_khali()
         If Trim(TextBox1.Text) = "" Or Trim(TextBox1.Text) = "-1" Then Exit Sub
 
         Dim dt As New DataTable

@@ -147,7 +147,7 @@ Public Class WarehouseTests
     Public Sub AssetOfAnAssetReceiptIsIssuedToAUnit()
         Records.Base()
         ClearDocuments()
-        Dim seen As New List(Of String)
+        Dim seen As New List(Of String), again As String = Nothing
         Dim t = Answer(seen)
         Try
             AssetReceipt()
@@ -162,9 +162,12 @@ Public Class WarehouseTests
                     Cell(Grid(f), 0, 8, 1)
                     Click(f, "SaveToolStripButton")
                 End Sub)
+            ' Opened again, the window starts a new issue.
+            Within(Of Form_Havale_Anbar_riyali_amval)(Sub() Item(Main, "حوالهاموالToolStripMenuItem").PerformClick(), Sub(f) again = Txt(f, "TextBox1"))
         Finally
             t.Stop()
         End Try
+        Assert.Equal("", again)
         Assert.True(CBool(Sql("select sabt from havale_a1 where salmali=@p0 and noe='b' and code_h=1", CInt(Year))), String.Join(" / ", seen))
         ' The desk, from asset receipt 1, goes to the unit (account 101/1) under the asset account 102/1.
         Assert.Equal(1, CInt(Sql("select sh_gabz from havale_a2 where salmali=@p0 and noe='b' and code_h=1 and code_m_t=1 and code_m_m=1", CInt(Year))))
