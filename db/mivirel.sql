@@ -1219,6 +1219,24 @@ CREATE TABLE [dbo].[pardakht3] (
 )
 GO
 
+-- Purchase request headers as the start's upgrade (Form_main.2.vb) makes them. The upgrade adds
+-- the supplier columns (foroshandeh, foroshandehadress) before it makes the table, so on a new
+-- database they were never added and the request window could not load a request.
+CREATE TABLE [dbo].[Darkhastkharid1] (
+    [salmali] int NOT NULL,
+    [code_g] int NOT NULL,
+    [date] char(10) NULL,
+    [sabt] int NULL,
+    [falag] char(1) NULL,
+    [Code1D] int NULL,
+    [Code2D] int NULL,
+    [Code1M] int NULL,
+    [Code2M] int NULL DEFAULT ((0)),
+    [Sharh] nvarchar(300) NULL,
+    CONSTRAINT [PK_Darkhastkharid1_1] PRIMARY KEY ([salmali], [code_g])
+)
+GO
+
 CREATE TABLE [dbo].[pish_farz] (
     [salmali] int NULL,
     [r] int NULL,

@@ -399,6 +399,8 @@ Partial Public Class Form_DarkhastKharid1
                 ' handling runs again for the same code.
                 t1.Clear()
                 t1.Text = tt
+                ' The request is opened again as registered (TextBox10), as Enter in its number opens it.
+                insert1_aval()
             Else
                 Pmsgbox.ShowMessage(1, " فرم شماره " & t1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub

@@ -122,6 +122,8 @@ Partial Public Class Form_DarkhastKharid2
             ' whatever reacts to that event runs again for the saved code.
             t1.Clear()
             t1.Text = ccount
+            ' The request is opened again as registered (TextBox10), as Enter in its number opens it.
+            insert1_aval()
         Else
 
             Pmsgbox.ShowMessage(1, " فرم شماره " & t1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

@@ -94,6 +94,8 @@ Public Class PostingTests
             Call New System.Data.SqlClient.SqlCommand("delete from shercat where id=1", sys).ExecuteNonQuery()
             Fensaro.set_data.SabtDarkhatKharid = ""
         End Try
+        ' Each window closes once registered.
+        Assert.DoesNotContain(seen, Function(m) m.Contains("ثبت نشده است"))
         Assert.Equal(1, listed)
         Assert.Equal(8, CInt(Sql("select g1 from Darkhastkharid2 where salmali=@p0 and code_g=22", CInt(Year))))
         ' Voucher 1, dated as the receipt: 13,000 (5 x 2,600) debited to 8/1/1 and credited to 1/11/2, under the receipt's number.
