@@ -70,7 +70,7 @@ Public Class RequestTests
             t.Stop()
         End Try
         Assert.Equal(22, CInt(Sql("select code_g from Darkhastkharid1 where salmali=@p0", CInt(Year))))
-        Assert.True(CBool(Sql("select sabt from Darkhastkharid1 where salmali=@p0 and code_g=22", CInt(Year))), String.Join(" / ", seen))
+        Assert.True(Sql("select sabt from Darkhastkharid1 where salmali=@p0 and code_g=22", CInt(Year)) & "" = "1", String.Join(" / ", seen))
         Assert.Equal(5, CInt(Sql("select tadad from Darkhastkharid2 where salmali=@p0 and code_g=22 and code_k='11'", CInt(Year))))
         ' The window closes once the request is registered.
         Assert.DoesNotContain(seen, Function(m) m.Contains("ثبت نشده است"))
