@@ -52,9 +52,12 @@ Public Class RequestTests
                 SetText(f, "t1", "22")
                 Press(Member(f, "t1"), Keys.D2)
                 Press(Member(f, "t1"), Keys.Enter)
+                Idle()
                 Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
                 Cell(grid, 0, 3, "11")
+                Idle()
                 Cell(grid, 0, 6, 5)
+                Idle()
                 Click(f, "SaveToolStripButton")
             End Sub)
     End Sub
