@@ -42,6 +42,8 @@ Public Class RequestTests
     Friend Shared Sub PurchaseRequest()
         Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
         Sql("delete from Darkhastkharid2 where salmali=@p0", CInt(Year))
+        ' Receipt lines taken from the year's requests go too: the request window locks a line that a receipt took.
+        Sql("delete from g_anbar2 where salmaliKh=@p0", CInt(Year))
         Within(Of Form_DarkhastKharid2)(Sub() Item(Main, "درخواستخریدToolStripMenuItem").PerformClick(),
             Sub(f)
                 SetText(f, "t2", "1402/06/01")
@@ -52,12 +54,9 @@ Public Class RequestTests
                 SetText(f, "t1", "22")
                 Press(Member(f, "t1"), Keys.D2)
                 Press(Member(f, "t1"), Keys.Enter)
-                Idle()
                 Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
                 Cell(grid, 0, 3, "11")
-                Idle()
                 Cell(grid, 0, 6, 5)
-                Idle()
                 Click(f, "SaveToolStripButton")
             End Sub)
     End Sub
