@@ -11,7 +11,8 @@ namespace Bravara
     {
         protected override string TableName { get { return "Table_ER_Amaken_Kh"; } }
         protected override string MasulColumns { get { return "LastNameMalekM,NameMalekM"; } }
-        protected override int[] PickerTypes { get { return new[] { 7, 8, 7, 10 }; } }
+        protected override int[] PickerTypes { get { return new[] { 7, 8, 7, 10, 3, 4 }; } }
+        protected override string Names { get { return base.Names + ",(select Name from Table_EP_Tarif where FormName=N'نوع ساختمان' and Id=t.NoeSakhteman and code_dy=t.code_dy) As NoeSakhtemanTag"; } }
 
         internal fensaro.TextboxX_fensaroAll TNoeSakhteman;
 
@@ -38,6 +39,7 @@ namespace Bravara
 
         protected override void Loaded(DataRow r)
         {
+            TNoeSakhteman.Text = r["NoeSakhtemanTag"].ToString();
             TNoeSakhteman.Tag = r["NoeSakhteman"].ToString();
         }
     }

@@ -17,8 +17,10 @@ namespace Bravara
         protected virtual string TableName { get { return "Table_ER_Amaken_Om"; } }
         /// <summary>The columns holding the person in charge: household code, person Id.</summary>
         protected virtual string MasulColumns { get { return "LastNameMasul,NameMasul"; } }
-        /// <summary>The person picker's and the type list's modes for this form (list all, by the text typed).</summary>
-        protected virtual int[] PickerTypes { get { return new[] { 6, 5, 6, 11 }; } }
+        /// <summary>The person picker's, the type list's and the land picker's modes for this form (list all, by the text typed).</summary>
+        protected virtual int[] PickerTypes { get { return new[] { 6, 5, 6, 11, 1, 2 }; } }
+        /// <summary>The names the stored ids stand for: the premises type, the owner's land (its owner's last name and name).</summary>
+        protected virtual string Names { get { return ",(select Name from Table_EP_Tarif where FormName=N'انواع اماکن' and Id=t.NoeZamin and code_dy=t.code_dy) As NoeTag,(select LastName from View_Khanevar_Zamin where Id=t.LastNameMalek and code_dy=t.code_dy) As LastNameMalekTag,(select Name from View_Khanevar_Zamin where Id=t.LastNameMalek and code_dy=t.code_dy) As NameMalekTag"; } }
 
         internal fensaro.TextboxX_fensaroAll TId = new fensaro.TextboxX_fensaroAll();
         internal fensaro.TextboxX_fensaroAll TNameMasul = new fensaro.TextboxX_fensaroAll();
@@ -59,6 +61,8 @@ namespace Bravara
             TId.TextChanged += TId_TextChanged;
             TLastNameMasul.Leave += TLastNameMasul_Leave;
             TLastNameMasul.KeyDown += (s, e) => { if (e.KeyCode == Keys.F1) PickPerson(PickerTypes[0]); };
+            TLastNameMalek.Leave += TLastNameMalek_Leave;
+            TLastNameMalek.KeyDown += (s, e) => { if (e.KeyCode == Keys.F1) PickLand(PickerTypes[4]); };
             TNoe.Leave += (s, e) => LookupLeave(TNoe, "انواع اماکن", PickerTypes[3]);
             TNoe.KeyDown += (s, e) => { if (e.KeyCode == Keys.F1) PickType(PickerTypes[2]); };
             Dg.MouseDown += (s, e) => { if (Dg.CurrentRow != null) TId.Text = Dg.CurrentRow.Cells["Id"].Value.ToString(); };
@@ -157,7 +161,7 @@ namespace Bravara
         /// <summary>A stored record's Id shows it read-only, with Edit and Delete offered.</summary>
         private void TId_TextChanged(object sender, EventArgs e)
         {
-            DataTable dt = ClsFunction.FunQry(false, "select * from " + TableName + " where Id='" + ClsFunction.Val(TId.Text) + "' and code_dy='" + ClsFunction.code_dy + "'");
+            DataTable dt = ClsFunction.FunQry(false, "select *" + Names + " from " + TableName + " t where Id='" + ClsFunction.Val(TId.Text) + "' and code_dy='" + ClsFunction.code_dy + "'");
             if (TId.Text.Trim() == "" || dt.Rows.Count < 1) return;
             DataRow r = dt.Rows[0];
             string[] masul = MasulColumns.Split(',');
@@ -170,7 +174,10 @@ namespace Bravara
             }
             TLastNameMasul.Tag = r[masul[0]].ToString();
             TNameMasul.Tag = r[masul[1]].ToString();
+            TLastNameMalek.Text = r["LastNameMalekTag"].ToString();
             TLastNameMalek.Tag = r["LastNameMalek"].ToString();
+            TNameMalek.Text = r["NameMalekTag"].ToString();
+            TNoe.Text = r["NoeTag"].ToString();
             TNoe.Tag = r["NoeZamin"].ToString();
             TAddress.Text = r["Address"].ToString();
             Loaded(r);
@@ -203,6 +210,30 @@ namespace Bravara
             }
         }
 
+        /// <summary>The owner's land by the owner's last name typed: one land is taken, several open the land picker.</summary>
+        private void TLastNameMalek_Leave(object sender, EventArgs e)
+        {
+            if (TLastNameMalek.Text.Trim() == "" || TNameMalek.Text.Trim() != "") return;
+            SqlDataAdapter da = new SqlDataAdapter("select Id,Name,LastName,Address from View_Khanevar_Zamin where LastName like @LastName and code_dy=@code_dy", ClsFunction.con);
+            da.SelectCommand.Parameters.AddWithValue("@LastName", "%" + ClsFunction.toPersianSQL(TLastNameMalek.Text.Trim()) + "%");
+            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy);
+            DataTable dt = new DataTable();
+            da.Fill(dt);
+            if (dt.Rows.Count == 1)
+            {
+                TLastNameMalek.Text = dt.Rows[0]["LastName"].ToString();
+                TLastNameMalek.Tag = dt.Rows[0]["Id"].ToString();
+                TNameMalek.Text = dt.Rows[0]["Name"].ToString();
+                TAddress.Text = dt.Rows[0]["Address"].ToString();
+            }
+            else if (dt.Rows.Count > 1) PickLand(PickerTypes[5]);
+            else
+            {
+                MsgBox.ShowMessage(0, "لطفا نام خانوادگی را صحیح وارد نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                TLastNameMalek.Text = "";
+            }
+        }
+
         /// <summary>A lookup box takes the one list entry its text matches; several open the lookup picker.</summary>
         protected void LookupLeave(Control box, string list, int pickerType)
         {
@@ -221,6 +252,11 @@ namespace Bravara
         {
             Classfrm.SForm_ER_Khanevar_F1.Dgtype = dgtype;
             Classfrm.SForm_ER_Khanevar_F1.ShowDialog();
+        }
+
+        private void PickLand(int dgtype)
+        {
+            new Frm_ER_Zamin_F1 { dgtype = dgtype }.ShowDialog();
         }
 
         protected void PickType(int formtype)

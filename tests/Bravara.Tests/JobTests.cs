@@ -575,13 +575,15 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J5: a public and a private premises, each with a resident in charge and its type.
+    // J5: a public and a private premises, each with a resident in charge, its type and the owner's
+    // land (the resident's second land, from the land picker: by the last name typed, then by F1);
+    // each record loaded again shows its type names and the owner's land.
     [Fact]
     public void PremisesAreRegisteredWithTheResidentInCharge()
     {
         InMain(main =>
         {
-            People(main);
+            Lands(main);
             Lookup(main, "buttonCommand16", "مسجد", "مغازه");
             Lookup(main, "buttonCommand3", "آجری");
             foreach (var (command, noe) in new[] { ("buttonCommand23", "مسجد"), ("buttonCommand21", "مغازه") })
@@ -589,14 +591,26 @@ public partial class JobTests
                 Command(main, command);
                 var form = Tab<Frm_ER_Amaken_OM>(main);
                 TypeAndLeave(form, "TLastNameMasul", "کریمی");
+                InDialog(() =>
+                {
+                    if (form is Frm_ER_Amaken_Kh) Invoke(Field<Control>(form, "TLastNameMalek"), "OnKeyDown", new KeyEventArgs(Keys.F1));
+                    else TypeAndLeave(form, "TLastNameMalek", "کریمی");
+                }, picker =>
+                {
+                    Field<Janus.Windows.GridEX.GridEX>(picker, "DgF1").Row = 1;
+                    Click(picker, "ToolStripButton1");
+                });
                 TypeAndLeave(form, "TNoe", noe);
                 if (form is Frm_ER_Amaken_Kh) TypeAndLeave(form, "TNoeSakhteman", "آجری");
                 Type(form, "TAddress", "میدان " + noe);
                 Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+                Type(form, "TId", "1");
+                var boxes = new[] { "TLastNameMalek", "TNameMalek", "TNoe" }.Concat(form is Frm_ER_Amaken_Kh ? new[] { "TNoeSakhteman" } : new string[0]);
+                Assert.Equal("کریمی حسن " + noe + (form is Frm_ER_Amaken_Kh ? " آجری" : ""), string.Join(" ", boxes.Select(b => Field<Control>(form, b).Text)));
             }
         });
-        Assert.Equal(new[] { "1 2 1 1 میدان مسجد" }, Rows("select Id, LastNameMasul, NameMasul, NoeZamin, Address from Table_ER_Amaken_Om where code_dy=@p0", RegisteredVillage.CodeDy));
-        Assert.Equal(new[] { "1 2 1 2 1 میدان مغازه" }, Rows("select Id, LastNameMalekM, NameMalekM, NoeZamin, NoeSakhteman, Address from Table_ER_Amaken_Kh where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 2 1 2 1 میدان مسجد" }, Rows("select Id, LastNameMasul, NameMasul, LastNameMalek, NoeZamin, Address from Table_ER_Amaken_Om where code_dy=@p0", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 2 1 2 2 1 میدان مغازه" }, Rows("select Id, LastNameMalekM, NameMalekM, LastNameMalek, NoeZamin, NoeSakhteman, Address from Table_ER_Amaken_Kh where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 }
 
