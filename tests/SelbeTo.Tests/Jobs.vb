@@ -112,7 +112,7 @@ Friend Module Jobs
     End Sub
 
     ''' <summary>
-    ''' Removes what the tests seeded (every row of province 91, the company and the user's rights).
+    ''' Removes what the tests seeded (every row of provinces 91 and 03, the company and the user's rights).
     ''' The consolidated database's tables are emptied: a village's sending (another part's job) leaves
     ''' its councils and fiscal year there, and the main window takes the latest year it holds.
     ''' </summary>
@@ -121,11 +121,11 @@ Friend Module Jobs
             Exec(Db("CalriRoRAD"), "delete from " & t)
         Next
         For Each t In {"dehyarientekab", "Ostan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
-            Exec(Db("CalriRoRADSys"), "delete from " & t & " where code_a = '91'")
+            Exec(Db("CalriRoRADSys"), "delete from " & t & " where code_a in ('91', '03')")
         Next
         Exec(Db("CalriRoRADSys"), "delete from shercat where id = 900")
         For Each t In {"astan", "shahrastan", "bakhsh", "dahastan", "dehyari"}
-            Exec(Db("FensaroCompany"), "delete from " & t & " where code_a = '91'")
+            Exec(Db("FensaroCompany"), "delete from " & t & " where code_a in ('91', '03')")
         Next
         Exec(Db("Fensaro_Sys"), "delete from UserD where id = @p0", User)
     End Sub
@@ -201,11 +201,11 @@ Friend Module Jobs
 
     ''' <summary>
     ''' Narrows the report scope as a user does (the province came with the user's rights): the county
-    ''' picker moves county 05 over; for one council, the district and rural district pickers move
-    ''' all theirs and the council picker moves that council.
+    ''' picker moves county 05 over (for one council, its county); for one council, the district and
+    ''' rural district pickers move all theirs and the council picker moves that council.
     ''' </summary>
     Friend Sub ChooseScope(ByVal f As Frm_GozareshTajmi, Optional ByVal council As String() = Nothing)
-        Pick(f, "ButtonX1", "05")
+        Pick(f, "ButtonX1", If(council Is Nothing, "05", council(1)))
         If council Is Nothing Then Return
         Pick(f, "ButtonX2", Nothing)
         Pick(f, "ButtonX3", Nothing)

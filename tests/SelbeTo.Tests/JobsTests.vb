@@ -148,6 +148,10 @@ Public Class JobsTests
     <Fact>
     Public Sub BudgetFormsPrintTheApprovedRevenueOfTheScopeForTheYear()
         Jobs.Councils(1402)
+        ' The approved revenue of a line in each council, as their sending leaves it; C lies outside the scope.
+        Jobs.RevenueBudget(Jobs.A, 1402, 6, 1, 1, 1, 1, 5000, 6000, 60)
+        Jobs.RevenueBudget(Jobs.B, 1402, 6, 1, 1, 1, 1, 4000, 4000, 40)
+        Jobs.RevenueBudget(Jobs.C, 1402, 6, 1, 1, 1, 1, 9000, 9000, 50)
         Dim f = Jobs.ReportsWindow(0)
         Jobs.ChooseScope(f)
         Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 1
@@ -155,8 +159,7 @@ Public Class JobsTests
         Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
         Assert.IsType(Of bodje_ms_1)(s.Report)
         Assert.Equal({"1400", "1401"}, {s.Param("sal_magabl").ToString(), s.Param("sal_gabl").ToString()})
-        Assert.StartsWith("{budje_pishnahadi_daramad_show.salmali}=1402 ", s.Report.RecordSelectionFormula)
-        Assert.EndsWith(" and {budje_pishnahadi_daramad_show.Id}=" & modPublic.IdDeh & " ", s.Report.RecordSelectionFormula)
+        Assert.Equal({"t-A 1 5000", "t-B 1 4000"}, Lines(s.Tables.Single(), "code_dy", "code_t2", "mab_boje_m"))
     End Sub
 
     <Fact>
@@ -263,12 +266,24 @@ Public Class JobsTests
     Public Sub SeedingGivesACouncilWithoutAccountsTheTemplatesChart()
         Jobs.Councils(1402)
         Dim rad = Jobs.Db("CalriRoRAD")
-        ' A council of province 03 with no chart yet, and the template council's chart.
-        Jobs.Exec(Jobs.Db("CalriRoRADSys"), "insert into dehyarientekab (Id, code_a, code_sh, code_b, code_da, code_dy, SabtOs, SabtSh, SabtBa, SabtDa, SabtDy, Sath) values (9002, '03', '02', '02', '0001', 't-03dy', 1, 1, 1, 1, 1, '5')")
-        Jobs.Exec(rad, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, Sabt) values ('03', '02', '02', '0001', 't-03dy', N'دهیاری بی حساب', 1)")
+        Dim co = Jobs.Db("FensaroCompany")
+        ' A council of province 03 (in the main program's company and uploaded) with no chart yet, the
+        ' template council's chart, and the user's rights on province 03.
+        Jobs.Exec(co, "insert into astan (code_a, name_a) values ('03', N'استان 03')")
+        Jobs.Exec(co, "insert into shahrastan (code_a, code_sh, name_sh) values ('03', '02', N'شهرستان 02')")
+        Jobs.Exec(co, "insert into bakhsh (code_a, code_sh, code_b, name_b) values ('03', '02', '02', N'بخش 02')")
+        Jobs.Exec(co, "insert into dahastan (code_a, code_sh, code_b, code_da, name_da) values ('03', '02', '02', '0001', N'دهستان 0001')")
+        For Each target In {co, rad}
+            Jobs.Exec(target, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, Sabt) values ('03', '02', '02', '0001', 't-03dy', N'دهیاری بی حساب', 1)")
+        Next
         Jobs.Exec(rad, "insert into Coding (CodeA, CodeSh, CodeB, CodeDa, CodeDy, salmali, codeg, codek, CodeM, codet1, codet2, CodeH, name, Sath, Sabt) values ('03', '02', '02', '0001', '012032267', 1402, 1, 12, 0, 0, 0, '112', N'بانک', 2, 0)")
+        Jobs.Exec(Jobs.Db("Fensaro_Sys"), "update UserD set code_a = '03' where id = @p0", Jobs.User)
         Try
-            Dim fr = Jobs.MainWindow()
+            ' The council chosen with the scope pickers.
+            Jobs.ChooseScope(Jobs.ReportsWindow(4), {"03", "02", "02", "0001", "t-03dy"})
+            Dim scope = Jobs.Query(Jobs.Db("CalriRoRADSys"), "select code_dy, Sath from dehyarientekabMaxSath where Id = @p0", CInt(modPublic.IdDeh)).Rows.Cast(Of DataRow)().Single()
+            Assert.Equal({"t-03dy", "5"}, {scope(0).ToString().Trim(), scope(1).ToString()})
+            Dim fr = Application.OpenForms.OfType(Of Frm_main)().Single()
             ' The hidden copy button: the copy runs on a thread of its own.
             GetType(Frm_main).GetMethod("Button1_Click_1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(fr, {fr, EventArgs.Empty})
             Dim copied As DataTable = Nothing
@@ -289,8 +304,6 @@ Public Class JobsTests
             Dim r = copied.Rows.Cast(Of DataRow)().Single()
             Assert.Equal({"03", "1402", "1", "12", "بانک"}, r.ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
         Finally
-            Jobs.Exec(Jobs.Db("CalriRoRADSys"), "delete from dehyarientekab where Id = 9002")
-            Jobs.Exec(rad, "delete from dehyari where code_dy = 't-03dy'")
             Jobs.Exec(rad, "delete from Coding where CodeDy in ('t-03dy', '012032267')")
         End Try
     End Sub

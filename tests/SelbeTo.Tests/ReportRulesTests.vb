@@ -82,12 +82,17 @@ Public Class ReportRulesTests
     <Fact>
     Public Sub TheBlankBudgetFormListsEveryLineOfTheYear()
         Jobs.Councils(1402)
+        ' A line of A with its amounts, a line of B with none yet.
+        Jobs.RevenueBudget(Jobs.A, 1402, 6, 1, 1, 1, 1, 5000, 5000, 60)
+        Jobs.RevenueBudget(Jobs.B, 1402, 6, 1, 1, 1, 2, 0, 0, 0)
         Dim f = Jobs.ReportsWindow(0)
+        Jobs.ChooseScope(f)
         Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 4
         Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
         Assert.IsType(Of bodje_p_1)(s.Report)
         Assert.Equal(0, CInt(s.Param("noe")))
-        Assert.DoesNotContain("mab_", s.Report.RecordSelectionFormula)
+        Assert.Equal({"t-A 1 5000", "t-B 2 0"}, s.Tables.Single().Rows.Cast(Of DataRow)().Select(Function(r) r("code_dy").ToString().Trim() & " " & CInt(r("code_t2")) & " " & CDec(r("mab_boje_p")).ToString("0")).OrderBy(Function(x) x).ToArray())
     End Sub
 
     <Fact>
