@@ -2868,7 +2868,7 @@ CREATE TABLE [dbo].[p_Ev_Ahkam_Moshakhasat] (
     [DarsadJanbazi] nvarchar(50) NULL,
     [code_shogl] nvarchar(50) NULL,
     -- Sign-in's upgrade adds these only to a company below version 1403008; a new company
-    -- (Soft_Version empty) is stamped 1403008 and never runs it, yet the decree form saves them.
+    -- carries 1403008 (Soft_Version below) and never runs it, yet the decree form saves them.
     [sanavatsal] nvarchar(2) NOT NULL DEFAULT(''),
     [sanavatmah] nvarchar(2) NOT NULL DEFAULT(''),
     [sanavatroz] nvarchar(2) NOT NULL DEFAULT(''),
@@ -4467,7 +4467,7 @@ CREATE TABLE [dbo].[sod] (
 )
 GO
 
--- DateH: the date of the release the sign-in stamps on a new company (version 1403008), which
+-- DateH: the date of the release a new company carries (version 1403008), which
 -- the payroll's monthly input reads as year/month.
 CREATE TABLE [dbo].[Soft_Version] (
     [Version] nvarchar(50) NULL,
@@ -4477,6 +4477,10 @@ CREATE TABLE [dbo].[Soft_Version] (
     [DateDarGozaresh] int NULL DEFAULT ((0)),
     [ostan_phishfarz] nvarchar(50) NULL
 )
+GO
+-- The template is at the program's version, as the sign-in's upgrade leaves a company: it reads
+-- this row (Frm_vorod.SetDatabase) and has nothing to add.
+INSERT INTO [dbo].[Soft_Version] ([Version]) VALUES (N'1403008')
 GO
 
 CREATE TABLE [dbo].[SoratAglam1] (
