@@ -24,9 +24,10 @@ Public Class SplashScreen10
         Application.DoEvents()
         Dim job As Integer = noe
         noe = 0
-        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
-        ' hangs on its next ShowDialog.
-        BeginInvoke(New MethodInvoker(AddressOf Close))
         If job = 1 Then Frm_main.BakClose()
+        ' Closed once Shown has returned: under Mono a window that closes itself inside its Shown
+        ' hangs on its next ShowDialog. Asked only after the job, as a close asked while the job's
+        ' own windows (the settings BakClose opens with no backup path) are up is lost.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 End Class
