@@ -87,4 +87,25 @@ Public Class TextboxX_fensaroAllTests
         day.Text = "14030101"
         Assert.Equal("1403/01/01", day.Text)
     End Sub
+
+    ' Tarikh stands on the forms' dates, years and names alike and keeps no mode: a year the code
+    ' puts in a four-character box and the workshop name stay as set, where the date mode spoils both.
+    <Fact>
+    Public Sub TarikhBoxesKeepTheYearsAndNamesTheFormsPutThere()
+        Dim year As New Box With {.TypeAll = TypeAll.Tarikh, .MaxLength = 4}
+        year.DoEnter()
+        year.Text = "1403"
+        year.DoLeave()
+        Assert.Equal("1403", year.Text)
+        Assert.Equal(4, year.MaxLength)
+        Dim workshop As New Box With {.TypeAll = TypeAll.Tarikh}
+        workshop.Text = "کارگاه مرکزی"
+        workshop.DoLeave()
+        Assert.Equal("کارگاه مرکزی", workshop.Text)
+        Dim asDate As New Box With {.TypeAll = TypeAll.shamsi_date}
+        asDate.Text = "1403"
+        Assert.NotEqual("1403", asDate.Text)
+        asDate.Text = "کارگاه مرکزی"
+        Assert.Equal("", asDate.Text)
+    End Sub
 End Class
