@@ -61,4 +61,47 @@ Public Class BackupTests
             IO.Directory.Delete(dir, True)
         End Try
     End Sub
+
+    ' A partial (differential) backup from the menu holds what changed after the full one: the
+    ' restore of the full file with the partial one brings back a row written in between.
+    <Fact>
+    Public Sub PartialBackupIsRestoredOverTheFullOne()
+        SignedIn.Connect()
+        SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9302)
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_diff_" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        IO.Directory.CreateDirectory(dir)
+        Dim full As String = IO.Path.Combine(dir, "FullBakup_" & SignedIn.CompanyDb & "_1403.bak")
+        Dim partial_ As String = IO.Path.Combine(dir, "DifferentialBakup_" & SignedIn.CompanyDb & "_1403.bak")
+        Dim main As Form = SignedIn.Main
+        Dim restore As Frm_Restore = CType(SignInTests.DefaultForm("Frm_Restore"), Frm_Restore)
+        Try
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK,
+                Sub() Choosing(CType(SignedIn.Field(main, "SaveFileDialog1"), FileDialog), full,
+                               Sub() SignedIn.Press(SignedIn.Field(main, "ToolStripMenuItem9"))))
+            SignedIn.Sql(set_data.con, "insert into d_chart (id, onvan) values (@p0, @p1)", 9302, "پس از پشتیبان کلی")
+            shown.AddRange(SignedIn.Answering(DialogResult.OK,
+                Sub() Choosing(CType(SignedIn.Field(main, "SaveFileDialog1"), FileDialog), partial_,
+                               Sub() SignedIn.Press(SignedIn.Field(main, "تهیهنسخهپشتیبانجزئیToolStripMenuItem")))))
+            Assert.True(IO.File.Exists(partial_), String.Join(" / ", shown))
+            SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9302)
+            Dim restoring As New Timer With {.Interval = 150}
+            AddHandler restoring.Tick, Sub()
+                                           If Not restore.Visible Then Return
+                                           restoring.Stop()
+                                           Choosing(CType(SignedIn.Field(restore, "OpenFileDialog1"), FileDialog), full, Sub() CType(SignedIn.Field(restore, "ButtonX7"), Button).PerformClick())
+                                           Choosing(CType(SignedIn.Field(restore, "OpenFileDialog1"), FileDialog), partial_, Sub() CType(SignedIn.Field(restore, "ButtonX3"), Button).PerformClick())
+                                           CType(SignedIn.Field(restore, "ButtonX2"), Button).PerformClick()
+                                       End Sub
+            restoring.Start()
+            shown.AddRange(SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Press(SignedIn.Field(main, "ToolStripMenuItem10"))))
+            restoring.Stop()
+            SignedIn.Connect()
+            Dim row As DataTable = SignedIn.Sql(set_data.con, "select onvan from d_chart where id=@p0", 9302)
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
+            Assert.Equal("پس از پشتیبان کلی", row.Rows(0)(0).ToString)
+        Finally
+            If set_data.con.State = ConnectionState.Open Then SignedIn.Sql(set_data.con, "delete from d_chart where id=@p0", 9302)
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
 End Class

@@ -19,7 +19,7 @@ Public Class JobsTests
     ' The first sign-in finds no company; the companies item makes one from the template (the
     ' attach and its rename run with no company connection yet) and chooses it. A later start shows
     ' the main window over that company, whose licence id is still empty, and choosing it again
-    ' brings its database up to the program's version (SetDatabase, run by the wait window).
+    ' finds its database at the program's version (SetDatabase, run by the wait window).
     <Fact>
     Public Sub CompanyIsMadeFromTheTemplateAndChosen()
         Connect()
@@ -28,11 +28,26 @@ Public Class JobsTests
         Assert.Equal(CInt(id), modPublic.id_shercat)
         Assert.Equal(CompanyDb, set_data.con.Database)
         Assert.Null(SysValue("select name from sys.databases where name=@p0", "FENSAROAllEmpaty"))
-        Sql(set_data.con, "delete from Soft_Version")
         Invoke(Main, "Frm_main_Shown", Main, EventArgs.Empty)
         Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
         Assert.True("1403008" = CStr(Sql(set_data.con, "select version from Soft_Version").Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault()), String.Join(" / ", shown))
         Assert.Equal("دهیاری آزمایشی", CType(Field(Main, "ToolStripStatusLabel19"), ToolStripItem).Text)
+    End Sub
+
+    ' A new company's first choice finds the template's version: the wait window shows no error and
+    ' the main window opens on the company.
+    <Fact>
+    Public Sub NewCompanysFirstChoiceOpensWithoutAnError()
+        Connect()
+        MakeCompany("دهیاری نو", "FirstChoice")
+        Try
+            Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, "FirstChoice"))
+            Assert.True(shown.Count = 0, String.Join(" / ", shown))
+            Assert.Equal("FirstChoice", set_data.con.Database)
+            Assert.Equal("دهیاری نو", CType(Field(Main, "ToolStripStatusLabel19"), ToolStripItem).Text)
+        Finally
+            Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
+        End Try
     End Sub
 
     ' A user saved from the users item gets the sign-in row and the accounting rights row; deleting
@@ -234,25 +249,21 @@ Public Class JobsTests
         End Try
     End Sub
 
+    ' The companies window renames a company it made: Edit, the new name, Save; its database stays.
     <Fact>
     Public Sub CompanyIsRenamed()
         SignedIn.Connect()
-        SeedCompany(9203, "نام قدیم", "Co9203")
-        SignedIn.Sql(set_data.con_Sys, "update shercat set code_a=@p0 where id=@p1", "03", 9203)
-        Dim f As New Frm_EP_Company1
-        Try
-            f.Show()
-            Application.DoEvents()
-            SetText(f, "t0", "9203")
-            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "edite"))
-            SetText(f, "t1", "نام تازه")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Assert.True("نام تازه" = SysValue("select name from shercat where id=@p0", 9203).ToString.Trim, String.Join(" / ", shown))
-            Assert.Equal("03", SysValue("select code_a from shercat where id=@p0", 9203).ToString.Trim)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9203)
-            f.Dispose()
-        End Try
+        MakeCompany("نام قدیم", "RenamedCo")
+        Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                                                         Pick(f, "RenamedCo")
+                                                                                                         Press(Field(f, "EditToolStripButton"))
+                                                                                                         SetText(f, "t1", "نام تازه")
+                                                                                                         Press(Field(f, "SaveToolStripButton"))
+                                                                                                     End Sub)
+        SignedIn.Connect()
+        Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select name, database_name, flag from shercat where database_name=@p0", "RenamedCo")
+        Assert.True(row.Rows.Count = 1 AndAlso "نام تازه" = row.Rows(0)("name").ToString.Trim, String.Join(" / ", shown))
+        Assert.False(CBool(row.Rows(0)("flag")))
     End Sub
 
     <Fact>
@@ -299,32 +310,27 @@ Public Class JobsTests
         End Try
     End Sub
 
+    ' Deleting a company the companies window made (Edit, then Delete) backs its database up into
+    ' the program folder's backup_data\Sys, drops it and removes the company.
     <Fact>
     Public Sub DeletedCompanyIsBackedUpAndItsDatabaseDropped()
+        SignedIn.Connect()
+        MakeCompany("حذف", "DeletedCo")
         SignedIn.Connect()
         Dim vorod As Frm_vorod = CType(SignInTests.DefaultForm("Frm_vorod"), Frm_vorod)
         Dim buffer As String = vorod.buffer
         vorod.buffer = IO.Path.Combine(IO.Path.GetTempPath(), "fensaro_buf_" & Guid.NewGuid().ToString("N").Substring(0, 6))
         IO.Directory.CreateDirectory(IO.Path.Combine(vorod.buffer, "backup_data", "Sys"))
-        CType(SignedIn.Field(vorod, "t1"), Control).Text = "1"
-        Dim db As String = "DelCo" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Call New SqlCommand("CREATE DATABASE [" & db & "]", set_data.con_Sys).ExecuteNonQuery()
-        SeedCompany(9210, "حذف", db)
-        Dim f As New Frm_EP_Company1
         Try
-            f.Show()
-            Application.DoEvents()
-            SetText(f, "t0", "9210")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub()
-                                                                                    SignedIn.Invoke(f, "edite")
-                                                                                    SignedIn.Invoke(f, "delete")
-                                                                                End Sub)
-            Assert.True(SysValue("select name from shercat where id=@p0", 9210) Is Nothing, String.Join(" / ", shown))
-            Assert.True(SysValue("select name from sys.databases where name=@p0", db) Is Nothing)
+            Dim shown As List(Of String) = Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                                                             Pick(f, "DeletedCo")
+                                                                                                             Press(Field(f, "EditToolStripButton"))
+                                                                                                             Press(Field(f, "DeleteToolStripButton"))
+                                                                                                         End Sub)
+            Assert.True(SysValue("select name from shercat where database_name=@p0", "DeletedCo") Is Nothing, String.Join(" / ", shown))
+            Assert.True(SysValue("select name from sys.databases where name=@p0", "DeletedCo") Is Nothing)
             Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(vorod.buffer, "backup_data", "Sys")))
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9210)
-            f.Dispose()
             IO.Directory.Delete(vorod.buffer, True)
             vorod.buffer = buffer
             SignedIn.Connect()

@@ -128,23 +128,31 @@ Public Class RefusalTests
         End Try
     End Sub
 
+    ' A company that another user opened for editing in the companies window is refused here.
     <Fact>
     Public Sub CompanyOpenedByAnotherUserIsNotEdited()
         SignedIn.Connect()
-        JobsTests.SeedCompany(9302, "قفل شده", "Co9302")
-        SignedIn.Sql(set_data.con_Sys, "update shercat set flag=1 where id=@p0", 9302)
-        Dim f As New Frm_EP_Company1
-        Try
-            f.Show()
-            Application.DoEvents()
-            SetText(f, "t0", "9302")
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "edite"))
-            Assert.Contains("اطلاعات فوق توسط کاربر دیگری باز شده است", shown)
-            Assert.False(CType(SignedIn.Field(f, "SaveToolStripButton"), ToolStripButton).Enabled)
-        Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9302)
-            f.Dispose()
-        End Try
+        SignedIn.MakeCompany("قفل شده", "LockedCo")
+        SignedIn.Connect()
+        Dim saveOpen As Boolean = True
+        Dim shown As List(Of String) = SignedIn.Through(Of Frm_EP_Company1)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem2"),
+            Sub(f)
+                SignedIn.Pick(f, "LockedCo")
+                ' Meanwhile the other user's companies window opens the same company for editing.
+                Dim other As New Frm_EP_Company1
+                Try
+                    other.Show()
+                    Application.DoEvents()
+                    SignedIn.Pick(other, "LockedCo")
+                    SignedIn.Press(SignedIn.Field(other, "EditToolStripButton"))
+                Finally
+                    other.Dispose()
+                End Try
+                SignedIn.Press(SignedIn.Field(f, "EditToolStripButton"))
+                saveOpen = CType(SignedIn.Field(f, "SaveToolStripButton"), ToolStripButton).Enabled
+            End Sub)
+        Assert.Contains("اطلاعات فوق توسط کاربر دیگری باز شده است", shown)
+        Assert.False(saveOpen)
     End Sub
 
     <Fact>
@@ -188,23 +196,34 @@ End Class
 
 ''' <summary>The other ways the backup job takes: partial (differential) and at closing.</summary>
 Public Class BackupBranchTests
+    ' Exit (خروج) of a company with no backup path asks for it in the settings; once they close,
+    ' the wait window closes and the main window stays open, the closing cancelled.
     <Fact>
-    Public Sub PartialBackupWritesTheChosenFile()
+    Public Sub ExitWithNoBackupPathAsksForItAndStaysOpen()
         SignedIn.Connect()
-        JobsTests.SeedCompany(9401, "جزئی", "FensaroCompany")
-        Dim chosen As Integer = modPublic.id_shercat
-        modPublic.id_shercat = 9401
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "DIFF_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".bak")
-        Dim main As New Frm_main
+        SignedIn.MakeCompany("بی مسیر", "NoPathCo")
+        Dim stuck As Boolean = False
+        Dim ticks As Integer = 0
+        ' A wait window still up some seconds after the settings closed is recorded and closed.
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   If Application.OpenForms.OfType(Of Frm_tanzimat).Any(Function(x) x.Visible) Then ticks = 0 : Return
+                                   ticks += 1
+                                   Dim wait As SplashScreen10 = Application.OpenForms.OfType(Of SplashScreen10).FirstOrDefault(Function(x) x.Visible)
+                                   If wait Is Nothing OrElse ticks < 15 Then Return
+                                   stuck = True
+                                   wait.Close()
+                               End Sub
         Try
-            CType(SignedIn.Field(main, "SaveFileDialog1"), SaveFileDialog).FileName = file
-            main.BakupD()
-            Assert.True(IO.File.Exists(file))
+            SignedIn.Through(Of Frm_EP_Company1)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem2"), Sub(f) SignedIn.Choose(f, "NoPathCo"))
+            watch.Start()
+            Dim shown As List(Of String) = SignedIn.Through(Of Frm_tanzimat)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem16"), Nothing, DialogResult.OK)
+            Assert.Contains("لطفا مسیر تهیه نسخه پشتیبان را انتخاب نمایید", shown)
+            Assert.False(stuck, "the wait window stayed / " & String.Join(" / ", shown))
+            Assert.True(SignedIn.Main.Visible)
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9401)
-            modPublic.id_shercat = chosen
-            main.Dispose()
-            If IO.File.Exists(file) Then IO.File.Delete(file)
+            watch.Stop()
+            SignedIn.Through(Of Frm_EP_Company1)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem2"), Sub(f) SignedIn.Choose(f, SignedIn.CompanyDb))
         End Try
     End Sub
 

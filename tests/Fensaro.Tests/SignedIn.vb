@@ -57,15 +57,7 @@ Module SignedIn
             objDbfunctions.FunQry_Sys("ALTER TABLE [dbo].[User_Sys] ADD [Flag] [int]    NOT NULL CONSTRAINT [DF_User_Sys_Flag] DEFAULT ((0))", ClsFunction.DataType.DataTable)
             modPublic.dRemoteDate = Convert.ToDateTime(New SqlCommand("select CURRENT_TIMESTAMP", set_data.con_Sys).ExecuteScalar())
             SignIn("1", "1")
-            If modPublic.id_shercat = 0 Then
-                If IO.Directory.Exists(IO.Path.Combine(BinFolder, "Data", CompanyDb)) Then IO.Directory.Delete(IO.Path.Combine(BinFolder, "Data", CompanyDb), True)
-                Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
-                                                                                  SetText(f, "t1", "دهیاری آزمایشی")
-                                                                                  SetText(f, "t2", CompanyDb)
-                                                                                  Press(Field(f, "SaveToolStripButton"))
-                                                                                  Choose(f, CompanyDb)
-                                                                              End Sub)
-            End If
+            If modPublic.id_shercat = 0 Then MakeCompany("دهیاری آزمایشی", CompanyDb)
         End If
         ' Saving or restoring a company leaves none chosen: the user chooses it again there.
         If modPublic.id_shercat = 0 Then Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f) Choose(f, CompanyDb))
@@ -97,13 +89,31 @@ Module SignedIn
         Invoke(vorod, "ButtonX3_Click", Nothing, EventArgs.Empty)
     End Sub
 
-    ''' <summary>In the companies window, picks the company of the database from the list and chooses it (the select button).</summary>
-    Sub Choose(f As Form, db As String)
+    ''' <summary>
+    ''' Makes a company with the companies item: its name and database typed, then saved (the
+    ''' template's database attached under that name). Saving leaves none chosen.
+    ''' </summary>
+    Sub MakeCompany(name As String, db As String)
+        If IO.Directory.Exists(IO.Path.Combine(BinFolder, "Data", db)) Then IO.Directory.Delete(IO.Path.Combine(BinFolder, "Data", db), True)
+        Through(Of Frm_EP_Company1)(Field(Main, "ToolStripMenuItem2"), Sub(f)
+                                                                          SetText(f, "t1", name)
+                                                                          SetText(f, "t2", db)
+                                                                          Press(Field(f, "SaveToolStripButton"))
+                                                                      End Sub)
+    End Sub
+
+    ''' <summary>In the companies window, clicks the company of the database in the list.</summary>
+    Sub Pick(f As Form, db As String)
         Dim grid As DataGridView = CType(Field(f, "DataGridView1"), DataGridView)
         Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(6).Value).Trim = db)
         grid.CurrentCell = row.Cells(0)
         row.Selected = True
         Invoke(f, "DataGridView1_CellClick", grid, New DataGridViewCellEventArgs(0, row.Index))
+    End Sub
+
+    ''' <summary>In the companies window, picks the company of the database and chooses it (the select button).</summary>
+    Sub Choose(f As Form, db As String)
+        Pick(f, db)
         Press(Field(f, "ToolStripButton26"))
     End Sub
 
