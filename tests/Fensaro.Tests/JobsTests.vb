@@ -228,24 +228,36 @@ Public Class JobsTests
         Through(Of Frm_darbare)(Field(Main, "ToolStripMenuItem13"), Sub(f) label = CType(Field(f, "LabelX4"), Control).Text)
         Assert.Contains(modPublic.Version, label)
     End Sub
+    ' In the users window, the municipal accounting button opens the accounting rights; ticking a
+    ' group there grants its rights, which the user's save stores with the user.
     <Fact>
     Public Sub AccountingRightsOfAUserAreStored()
-        SignedIn.Connect()
-        Dim f As New Frm_tarif_karbar_mali
+        Connect()
+        Licensed(1)
+        Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 906)
+        Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 906)
         Try
-            SetText(f, "TextBox1", "9103")
-            SetText(f, "TextBox2", "کاربر مالی")
-            SetText(f, "TextBox3", "1")
-            f.GetType().GetField("a3", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).SetValue(f, True)
-            SignedIn.Invoke(f, "sabt")
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select name, a3, a4 from Vorod_mali where code=@p0", 9103)
-            Assert.Equal(1, row.Rows.Count)
+            Dim ticked As Boolean = False
+            Dim shown As List(Of String) = Through(Of Frm_K_User)(Field(Main, "ToolStripMenuItem7"), Sub(f)
+                SetText(f, "TextBox1", "906")
+                SetText(f, "TextBox2", "کاربر مالی")
+                SetText(f, "TextBox3", "1")
+                Through(Of Frm_tarif_karbar_mali)(Field(f, "ButtonX1"), Sub(r)
+                                                                         PickGroup(r, "اطلاعات پایه")
+                                                                         Tick(Field(r, "CheckBox1"))
+                                                                         ticked = CType(Field(r, "CheckBox1"), CheckBox).Checked
+                                                                     End Sub)
+                Press(Field(f, "ToolStripButton18"))
+            End Sub)
+            Assert.True(ticked)
+            Dim row As DataTable = Sql(set_data.con_Sys, "select name, a3, a9 from Vorod_mali where code=@p0", 906)
+            Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
             Assert.Equal("کاربر مالی", row.Rows(0)("name").ToString.Trim)
             Assert.True(CBool(row.Rows(0)("a3")))
-            Assert.False(CBool(row.Rows(0)("a4")))
+            Assert.False(CBool(row.Rows(0)("a9")))
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 9103)
-            f.Dispose()
+            Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 906)
+            Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 906)
         End Try
     End Sub
 

@@ -253,26 +253,36 @@ End Class
 
 ''' <summary>The user job also stores the rights its rights forms hold.</summary>
 Public Class UserRightsTests
+    ' With the option of the new rights (shercat.DastrasiKarbaranJadid, which no window writes) the
+    ' users window's village accounting button opens the menu rights; ticking a menu there grants its
+    ' rights, which the user's save stores in VorodAll.
     <Fact>
     Public Sub SavingAUserStoresItsVillageMenuRights()
         SignedIn.Connect()
+        SignedIn.Licensed(3)
         SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
         SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
-        Dim f As New Frm_K_User
+        SignedIn.Sql(set_data.con_Sys, "update shercat set DastrasiKarbaranJadid='1' where id=@p0", modPublic.id_shercat)
         Try
-            CType(SignedIn.Field(f, "TextBox1"), Control).Text = "904"
-            CType(SignedIn.Field(f, "TextBox2"), Control).Text = "کاربر دهیاری"
-            CType(SignedIn.Field(f, "TextBox3"), Control).Text = "1"
-            Dim rights As Frm_tarif_karbarDehyari1 = CType(SignInTests.DefaultForm("Frm_tarif_karbarDehyari1"), Frm_tarif_karbarDehyari1)
-            rights.list.Add(New Frm_tarif_karbarDehyari1.tablecols With {.IdKarbar = "904", .Sys = "mali", .Menu = "asnad", .ZirMenu = "sabt", .Noe = "1"})
-            SignedIn.Answering(DialogResult.Yes, Sub() SignedIn.Invoke(f, "sabt"))
-            Dim row As DataTable = SignedIn.Sql(set_data.con_Sys, "select Sys, Menu, ZirMenu from VorodAll where IdKarbar=@p0", 904)
-            Assert.Equal(1, row.Rows.Count)
-            Assert.Equal("asnad", row.Rows(0)("Menu").ToString)
+            Dim shown As List(Of String) = SignedIn.Through(Of Frm_K_User)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem7"), Sub(f)
+                SignedIn.SetText(f, "TextBox1", "904")
+                SignedIn.SetText(f, "TextBox2", "کاربر دهیاری")
+                SignedIn.SetText(f, "TextBox3", "1")
+                SignedIn.Through(Of Frm_tarif_karbarDehyari1)(SignedIn.Field(f, "ButtonX8"), Sub(r)
+                                                                                                 SignedIn.PickGroup(r, "ثبت اسناد")
+                                                                                                 SignedIn.Tick(SignedIn.Field(r, "CheckBox1"))
+                                                                                                 SignedIn.Press(SignedIn.Field(r, "SaveToolStripButton"))
+                                                                                             End Sub)
+                SignedIn.Press(SignedIn.Field(f, "ToolStripButton18"))
+            End Sub)
+            Dim rows As DataTable = SignedIn.Sql(set_data.con_Sys, "select Sys, Menu, ZirMenu, Noe from VorodAll where IdKarbar=@p0", 904)
+            Assert.True(rows.Rows.Count > 0, String.Join(" / ", shown))
+            Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("ثبت اسناد", r("Menu").ToString))
+            Assert.Contains(rows.Rows.Cast(Of DataRow), Function(r) r("ZirMenu").ToString = "سند حسابداری" AndAlso r("Noe").ToString = "ثبت")
         Finally
+            SignedIn.Sql(set_data.con_Sys, "update shercat set DastrasiKarbaranJadid=0 where id=@p0", modPublic.id_shercat)
             SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
             SignedIn.Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 904)
-            f.Dispose()
         End Try
     End Sub
 End Class

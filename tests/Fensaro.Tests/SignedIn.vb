@@ -117,6 +117,18 @@ Module SignedIn
         Press(Field(f, "ToolStripButton26"))
     End Sub
 
+    ''' <summary>In a window's list of groups (the grid's first column), clicks the group of the text.</summary>
+    Sub PickGroup(f As Form, text As String)
+        Dim grid As DataGridView = CType(Field(f, "DataGridView1"), DataGridView)
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value).Trim = text).Cells(0)
+    End Sub
+
+    ''' <summary>Clicks a check box as the user does: it toggles, then its Click runs.</summary>
+    Sub Tick(box As Object)
+        Assert.True(CType(box, Control).Visible AndAlso CType(box, Control).Enabled, CType(box, Control).Name & " cannot be reached")
+        Invoke(box, "OnClick", EventArgs.Empty)
+    End Sub
+
     Sub SetText(f As Object, name As String, text As String)
         CType(Field(f, name), Control).Text = text
     End Sub
