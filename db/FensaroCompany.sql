@@ -1010,7 +1010,12 @@ CREATE TABLE [dbo].[dehyari] (
     [SabtBa] nvarchar(50) NULL,
     [SabtDa] nvarchar(50) NULL,
     [SabtDy] nvarchar(50) NULL,
-    [E1] int NULL DEFAULT ((0))
+    [E1] int NULL DEFAULT ((0)),
+    [NameLatin] nvarchar(max) NOT NULL DEFAULT (''),
+    [ShenaseMaliyati] nvarchar(max) NOT NULL DEFAULT (''),
+    [KilidKhososi] nvarchar(max) NOT NULL DEFAULT (''),
+    [KilidOmomi] nvarchar(max) NOT NULL DEFAULT (''),
+    [sh_egtasadi] nvarchar(20) NOT NULL DEFAULT ('')
 )
 GO
 
@@ -7164,7 +7169,7 @@ GROUP BY p.code_p, p.name_p, p.family_p, m.name_karkard, m.code_morakhasi, p.cod
 GO
 
 -- Monthly statistics of budget heads, as Form_Show_Amare_mahane reads them by position: 0 code_g,
--- 1 code_k, 2 name_k, 3 approved budget, 4 the head's code and 5 its name (the grid's first
+-- 1 code_k, 2 name_k, 3 approved budget (boje_kol, or a village's budje_pishnahadi_daramad/_hazinejari), 4 the head's code and 5 its name (the grid's first
 -- columns), 6 the registered result from @date_s_min to @date_s_max (received for revenue,
 -- group 7; spent otherwise; closing vouchers left out), 7 the amended budget; @noe = 1 limits the
 -- heads to @code_g1/@code_k1 .. @code_g2/@code_k2.
@@ -7172,14 +7177,18 @@ CREATE PROCEDURE [dbo].[amar] (@sal int, @code_a char(10), @code_sh char(10), @c
     @code_dy nvarchar(50), @date_s_min char(10), @date_s_max char(10), @noe int, @code_g1 int, @code_k1 int,
     @code_g2 int, @code_k2 int) AS
 SELECT k.code_g, k.code_k, k.name_k,
-       (SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
-            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_boje,
+       ISNULL((SELECT SUM(b.mab_m) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy), 0)
+       + ISNULL((SELECT SUM(x.mab_boje_m) FROM dbo.budje_pishnahadi_daramad AS x WHERE x.salmali = @sal AND x.code_g = k.code_g AND x.code_k = k.code_k AND x.code_a = @code_a AND x.code_sh = @code_sh AND x.code_b = @code_b AND x.code_da = @code_da AND x.code_dy = @code_dy), 0)
+       + ISNULL((SELECT SUM(x.mab_mosavab) FROM dbo.budje_pishnahadi_hazinejari AS x WHERE x.salmali = @sal AND x.code_g = k.code_g AND x.code_k = k.code_k AND x.code_a = @code_a AND x.code_sh = @code_sh AND x.code_b = @code_b AND x.code_da = @code_da AND x.code_dy = @code_dy), 0) AS mab_boje,
        k.code_h AS code_hk, k.name_k AS name_h,
        (SELECT SUM(CASE WHEN k.code_g = 7 THEN s.mab_bas - s.mab_bad ELSE s.mab_bad - s.mab_bas END) FROM dbo.daftar_atabarat AS s
             WHERE s.salmali = @sal AND s.code_g = k.code_g AND s.code_k = k.code_k AND s.sabt_m = 1
             AND s.date_s >= @date_s_min AND s.date_s <= @date_s_max AND s.code_a = @code_a AND s.code_sh = @code_sh AND s.code_b = @code_b AND s.code_da = @code_da AND s.code_dy = @code_dy) AS mab_dore,
-       (SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
-            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy) AS mab_eslah
+       ISNULL((SELECT SUM(b.sum_mande) FROM dbo.boje_kol AS b WHERE b.salmali = @sal AND b.code_g = k.code_g AND b.code_k = k.code_k
+            AND b.code_a = @code_a AND b.code_sh = @code_sh AND b.code_b = @code_b AND b.code_da = @code_da AND b.code_dy = @code_dy), 0)
+       + ISNULL((SELECT SUM(CASE WHEN x.mab_boje_motamem > 0 THEN x.mab_boje_motamem ELSE x.mab_boje_m END) FROM dbo.budje_pishnahadi_daramad AS x WHERE x.salmali = @sal AND x.code_g = k.code_g AND x.code_k = k.code_k AND x.code_a = @code_a AND x.code_sh = @code_sh AND x.code_b = @code_b AND x.code_da = @code_da AND x.code_dy = @code_dy), 0)
+       + ISNULL((SELECT SUM(CASE WHEN x.mab_motamem > 0 THEN x.mab_motamem ELSE x.mab_mosavab END) FROM dbo.budje_pishnahadi_hazinejari AS x WHERE x.salmali = @sal AND x.code_g = k.code_g AND x.code_k = k.code_k AND x.code_a = @code_a AND x.code_sh = @code_sh AND x.code_b = @code_b AND x.code_da = @code_da AND x.code_dy = @code_dy), 0) AS mab_eslah
 FROM dbo.kol_hasab AS k
 WHERE k.salmali = @sal AND k.code_a = @code_a AND k.code_sh = @code_sh AND k.code_b = @code_b AND k.code_da = @code_da AND k.code_dy = @code_dy
   AND (@noe = 0 OR (k.code_g * 1000 + k.code_k >= @code_g1 * 1000 + @code_k1 AND k.code_g * 1000 + k.code_k <= @code_g2 * 1000 + @code_k2))

@@ -21,6 +21,17 @@ Partial Public Class Form_Tarif_Deh
         PictureBox1.Image = Nothing
     End Sub
 
+    ''' <summary>
+    ''' F1 in the province, county, district or rural-district code opens that level's list
+    ''' (Form_Tarif_Deh_Os, noe 1 to 4, under the codes typed above it), where its codes are defined:
+    ''' the village list (show_dehyari) shows a village only under defined areas.
+    ''' </summary>
+    Private Sub Area_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox3.KeyUp, TextBox5.KeyUp, TextBox7.KeyUp
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        Form_Tarif_Deh_Os.noe = Array.IndexOf(New Control() {TextBox1, TextBox3, TextBox5, TextBox7}, sender) + 1
+        Form_Tarif_Deh_Os.ShowDialog()
+    End Sub
+
     ''' <summary>Code boxes take digits and backspace only.</summary>
     Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress, TextBox15.KeyPress
         If Not IsNumeric(e.KeyChar) And Not e.KeyChar = vbBack Then e.KeyChar = Chr(0)
