@@ -213,6 +213,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
                     ' Latin and Arabic thousands separators are removed first, because Val would
                     ' stop at them: "1,250,000" gives 1250000 instead of 1.
                     DataGridView1.CurrentRow.Cells(5).Value = Val(Form_Budget_M_Hazine_JariE99.t2.Text.Replace(",", "").Replace("،", ""))
+                    BudgetGrid.SaveCell(DataGridView1, "budje_pishnahadi_hazinejari", cr, 5)
                 Catch ex As Exception
 
                 End Try
