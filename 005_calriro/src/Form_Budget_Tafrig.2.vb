@@ -85,13 +85,19 @@ Partial Public Class Form_Budget_Tafrig
         "RETURNS table as return ( SELECT     salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy, SUM(mab_bad) AS mab_bad, SUM(mab_bas) " & _
                    " AS mab_bas FROM         sanad WHERE     (sabt_m <> 0)  and  (date_s >=@dateAs)  and  (date_s <=@dateTa)  and ((noe<>'1' and noe<>'2') or noe is null)GROUP BY salmali, code_g, code_k, code_m, code_t, code_t2, code_a, code_sh, code_b, code_da, code_dy )", ClsFunction.DataType.DataTable)
 
+        End If
+        ' The revenue comparison (9) and the balance summary (11) read the unit's revenue group
+        ' (CodeGDaramad, 6 for villages) up to @date, or from 1399 between two dates.
+        If NoeMali = 1 And salmali >= 1399 Or NoeMali = 3 Then
+            Dim dates As String = If(NoeMali = 3, "@date char(10)", "@dateAs char(10) ,@dateTa char(10)")
+            Dim jam As String = If(NoeMali = 3, "sanad_jam(@date)", "sanad_jamA ( @dateAs,@dateTa )")
             Dim st As String = ""
-            ' Revenue comparison for code_g '7'. jam_vosoli is credit minus debit (mab_bas -
+            ' Revenue comparison for the revenue group. jam_vosoli is credit minus debit (mab_bas -
             ' mab_bad), the reverse of the spending procedures. For example, mab_bas 5,000,000 and
             ' mab_bad 200,000 with @TagsimArgam 1000 gives round(4,800,000 / 1000) = 4800. The
             ' LEFT OUTER JOIN keeps budget lines that have no postings in the range, and the CASEs
             ' turn their missing amounts into 0.
-            st = " ALTER PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int)"
+            st = " ALTER PROCEDURE [dbo].[tafrig_bodje_9]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10)," & dates & ",@TagsimArgam int)"
             st = st & " AS"
             st = st & " SELECT     budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, "
             st = st & "                     budje_pishnahadi_daramad_show.code_t, budje_pishnahadi_daramad_show.code_t2, budje_pishnahadi_daramad_show.code_hk, "
@@ -108,7 +114,7 @@ Partial Public Class Form_Budget_Tafrig
             st = st & "                 THEN budje_pishnahadi_daramad_show.mab_boje_motamem_p ELSE 0 END AS  mab_boje_motamem_p, "
             st = st & "                budje_pishnahadi_daramad_show.sahm_jarie_motamem_p"
             st = st & " FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN"
-            st = st & "                sanad_jamA ( @dateAs,@dateTa )  as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND "
+            st = st & "                " & jam & "  as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND "
             st = st & "                budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND "
             st = st & "                budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND "
             st = st & "                budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND "
@@ -120,7 +126,7 @@ Partial Public Class Form_Budget_Tafrig
             st = st & "            budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND "
             st = st & "         budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy"
             st = st & " WHERE    budje_pishnahadi_daramad_show.salmali =@sal " & _
-                    "and  (budje_pishnahadi_daramad_show.code_g = '7')  " & _
+                    "and  (budje_pishnahadi_daramad_show.code_g = '" & CodeGDaramad & "')  " & _
                     " and  budje_pishnahadi_daramad_show.code_a = @code_a  " & _
                      " and budje_pishnahadi_daramad_show.code_sh = @code_sh  " & _
                     " and budje_pishnahadi_daramad_show.code_b = @code_b  " & _
@@ -137,7 +143,7 @@ Partial Public Class Form_Budget_Tafrig
             ' the NULLs of the outer join gives NULL. Only jam_vosoli is turned into 0; the four
             ' share columns stay NULL. The filters sit in HAVING, which works only because every
             ' filtered column is also in the GROUP BY.
-            st = " ALTER PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10),@dateAs char(10) ,@dateTa char(10),@TagsimArgam int)"
+            st = " ALTER PROCEDURE [dbo].[tafrig_bodje_11]   ( @sal int,@code_a char(10) ,@code_sh char(10) ,@code_b char(10) ,@code_da char(10) ,@code_dy char(10)," & dates & ",@TagsimArgam int)"
             st = st & " AS"
             st = st & " SELECT       budje_pishnahadi_daramad_show.name_m, "
             st = st & "                      CASE WHEN sum( sanad_jam.mab_bas - sanad_jam.mab_bad) IS NOT NULL  THEN round(sum( sanad_jam.mab_bas - sanad_jam.mab_bad)/@TagsimArgam,0) ELSE 0 END AS jam_vosoli"
@@ -147,7 +153,7 @@ Partial Public Class Form_Budget_Tafrig
             st = st & "  ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*sahm_jarie_motamem) / (@TagsimArgam*100)), 0) AS sahm_jar_motamem"
             st = st & " , ROUND((SUM(( sanad_jam.mab_bas - sanad_jam.mab_bad)*(100 - sahm_jarie_motamem)) / (@TagsimArgam*100)), 0) AS sahm_omrani_motamem"
             st = st & " FROM         budje_pishnahadi_daramad_show LEFT OUTER JOIN"
-            st = st & "                      sanad_jamA ( @dateAs,@dateTa )as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND "
+            st = st & "                      " & jam & "as   sanad_jam  ON budje_pishnahadi_daramad_show.salmali = sanad_jam.salmali AND "
             st = st & "                    budje_pishnahadi_daramad_show.code_g = sanad_jam.code_g AND "
             st = st & "                    budje_pishnahadi_daramad_show.code_k = sanad_jam.code_k AND "
             st = st & "                    budje_pishnahadi_daramad_show.code_m = sanad_jam.code_m AND "
@@ -159,14 +165,15 @@ Partial Public Class Form_Budget_Tafrig
             st = st & "                      budje_pishnahadi_daramad_show.code_da = sanad_jam.code_da AND "
             st = st & "                      budje_pishnahadi_daramad_show.code_dy = sanad_jam.code_dy"
             st = st & " GROUP BY  budje_pishnahadi_daramad_show.code_g, budje_pishnahadi_daramad_show.code_k, budje_pishnahadi_daramad_show.code_m, budje_pishnahadi_daramad_show.name_m, budje_pishnahadi_daramad_show.code_a, budje_pishnahadi_daramad_show.code_sh, budje_pishnahadi_daramad_show.code_b, budje_pishnahadi_daramad_show.code_da, budje_pishnahadi_daramad_show.code_dy, budje_pishnahadi_daramad_show.salmali, budje_pishnahadi_daramad_show.code_hm "
-            st = st & "  HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '7')  " & _
+            st = st & "  HAVING   budje_pishnahadi_daramad_show.salmali =@sal and  ( budje_pishnahadi_daramad_show.code_g = '" & CodeGDaramad & "')  " & _
                     " and  budje_pishnahadi_daramad_show.code_a = @code_a  " & _
                     " and budje_pishnahadi_daramad_show.code_sh = @code_sh  " & _
                     " and budje_pishnahadi_daramad_show.code_b = @code_b  " & _
                     "and budje_pishnahadi_daramad_show.code_da = @code_da  " & _
                     "and budje_pishnahadi_daramad_show.code_dy = @code_dy  "
             objDbfunctions.FunQry(st, ClsFunction.DataType.DataTable)
-
+        End If
+        If NoeMali = 1 And salmali >= 1399 Then
             ' CREATE only succeeds while tafrig_bodje_10A does not exist yet. Once it exists the
             ' statement changes nothing. On a fresh database it creates the function with a single
             ' @date, and the ALTER below then gives it its real body and parameters.

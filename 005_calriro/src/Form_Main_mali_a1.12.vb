@@ -254,6 +254,10 @@ Partial Public Class Form_Main_mali_a1
             ToolStripStatusLabel3.Text = set_data.name_karbar
             ToolStripTextBox4.Text = set_data.name_shercat
             ToolStripStatusLabel4.Text = set_data.name_shercat
+        Else
+            ' A village's year is the one the village entry chose (set_data.NameSalmali, id_salmali).
+            ToolStripTextBox5.Text = set_data.NameSalmali
+            ToolStripStatusLabel5.Text = set_data.NameSalmali
         End If
         ToolStripTextBox3.Text = "کاربر :" & RTrim(set_data.name_karbar)
         ToolStripStatusLabel3.Text = "کاربر :" & RTrim(set_data.name_karbar)

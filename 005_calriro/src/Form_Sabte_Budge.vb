@@ -205,7 +205,7 @@ Public Class Form_Sabte_Budge
 
         Me.DataGridView1.Columns(0).DataPropertyName = "code_h"
         Me.DataGridView1.Columns(1).DataPropertyName = "name_t2"
-        Me.DataGridView1.Columns(2).DataPropertyName = "mab_m"
+        Me.DataGridView1.Columns(2).DataPropertyName = mablag
         Me.DataGridView1.Columns(3).DataPropertyName = "code_g"
         Me.DataGridView1.Columns(4).DataPropertyName = "code_k"
         Me.DataGridView1.Columns(5).DataPropertyName = "code_m"
@@ -313,7 +313,7 @@ Public Class Form_Sabte_Budge
     Private Sub sabt()
         Dim cm As New SqlCommand
         cm.Connection = ClsFunction.setcon()
-        cm.CommandText = " update boje set mab_m=@mab_m where code_k='" & Val((DataGridView1.CurrentRow.Cells(4).Value.ToString)) & "'and code_g='" & Val((DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "'and code_m='" & Val((DataGridView1.CurrentRow.Cells(5).Value.ToString)) & "' and code_t='" & Val((DataGridView1.CurrentRow.Cells(6).Value.ToString)) & "'and code_t2='" & Val((DataGridView1.CurrentRow.Cells(7).Value.ToString)) & "' and salmali=" & Trim(id_salmali.ToString) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
+        cm.CommandText = " update boje set " & mablag & "=@mab_m where code_k='" & Val((DataGridView1.CurrentRow.Cells(4).Value.ToString)) & "'and code_g='" & Val((DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "'and code_m='" & Val((DataGridView1.CurrentRow.Cells(5).Value.ToString)) & "' and code_t='" & Val((DataGridView1.CurrentRow.Cells(6).Value.ToString)) & "'and code_t2='" & Val((DataGridView1.CurrentRow.Cells(7).Value.ToString)) & "' and salmali=" & Trim(id_salmali.ToString) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
         cm.CommandType = CommandType.Text
         cm.Parameters.AddWithValue("@mab_m", CDec(DataGridView1.CurrentRow.Cells(2).Value.ToString))
         cm.ExecuteNonQuery()
@@ -408,7 +408,7 @@ Public Class Form_Sabte_Budge
             If Me.ComboBoxEx1.Text = Trim(ComboItem1.Text) Then
                 cm = New SqlCommand
                 cm.Connection = ClsFunction.setcon()
-                cm.CommandText = " update boje set mab_m=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=7 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
+                cm.CommandText = " update boje set " & mablag & "=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=7 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
                 cm.CommandType = CommandType.Text
                 cm.Parameters.AddWithValue("@mab_m", 0)
                 cm.ExecuteNonQuery()
@@ -418,7 +418,7 @@ Public Class Form_Sabte_Budge
             If Me.ComboBoxEx1.Text = Trim(ComboItem2.Text) Then
                 cm = New SqlCommand
                 cm.Connection = ClsFunction.setcon()
-                cm.CommandText = " update boje set mab_m=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=1 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
+                cm.CommandText = " update boje set " & mablag & "=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=1 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
                 cm.CommandType = CommandType.Text
                 cm.Parameters.AddWithValue("@mab_m", 0)
                 cm.ExecuteNonQuery()
@@ -428,7 +428,7 @@ Public Class Form_Sabte_Budge
             If Me.ComboBoxEx1.Text = Trim(ComboItem3.Text) Then
                 cm = New SqlCommand
                 cm.Connection = ClsFunction.setcon()
-                cm.CommandText = " update boje set mab_m=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=2 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
+                cm.CommandText = " update boje set " & mablag & "=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=2 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
                 cm.CommandType = CommandType.Text
                 cm.Parameters.AddWithValue("@mab_m", 0)
                 cm.ExecuteNonQuery()
@@ -438,7 +438,7 @@ Public Class Form_Sabte_Budge
             If Me.ComboBoxEx1.Text = Trim(ComboItem4.Text) Then
                 cm = New SqlCommand
                 cm.Connection = ClsFunction.setcon()
-                cm.CommandText = " update boje set mab_m=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=3 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
+                cm.CommandText = " update boje set " & mablag & "=@mab_m where  salmali=" & Trim(id_salmali.ToString) & "and code_g=8 and code_k=3 and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
                 cm.CommandType = CommandType.Text
                 cm.Parameters.AddWithValue("@mab_m", 0)
                 cm.ExecuteNonQuery()

@@ -107,19 +107,10 @@ Public Class Form_Show_Amare_mahane
 
                 End If
 
-                ' This sums the annual budget of the row's group (column 0) and code (column 1)
-                ' for the current fiscal year and unit codes.
-                Dim sum_com As New SqlClient.SqlCommand(" select sum (sum_mande)  as sum from boje_kol where salmali=@salmali and code_g=@code_g and code_k=@code_k and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", con)
-                sum_com.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
-                sum_com.Parameters.AddWithValue("@code_g", Val(dta.Rows(cou).Item(0).ToString))
-                sum_com.Parameters.AddWithValue("@code_k", Val(dta.Rows(cou).Item(1).ToString))
-                sum_com.Parameters.AddWithValue("@code_a", set_data.code_a & "")
-                sum_com.Parameters.AddWithValue("@code_sh", set_data.code_sh & "")
-                sum_com.Parameters.AddWithValue("@code_b", set_data.code_b & "")
-                sum_com.Parameters.AddWithValue("@code_da", set_data.code_da & "")
-                sum_com.Parameters.AddWithValue("@code_dy", set_data.code_dy & "")
-                Dim sum_da As New SqlClient.SqlDataAdapter(sum_com)
-                sum_da.Fill(dat)
+                ' The annual budget of the row's group (column 0) and code (column 1) with its
+                ' amendments, as amar gives it (column 7, mab_eslah).
+                dat.Columns.Add("sum")
+                dat.Rows.Add(If(IsDBNull(dta.Rows(cou).Item(7)), 0, dta.Rows(cou).Item(7)))
                 If IsDBNull(dta.Rows(cou).Item(7)) = True Then
                     ec = bj_mas
                 Else
