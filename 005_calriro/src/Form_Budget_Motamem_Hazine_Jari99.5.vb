@@ -39,6 +39,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari99
                     ' Both the Latin and the Arabic comma are removed because Val stops at the
                     ' first one: "1,250,000" gives 1250000 here, but 1 without the Replace calls.
                     DataGridView1.CurrentRow.Cells(5).Value = Val(Form_Budget_M_Hazine_JariE99.t2.Text.Replace(",", "").Replace("،", ""))
+                    BudgetGrid.SaveCell(DataGridView1, "budje_pishnahadi_hazinejari", rowindex, 5)
                 Catch ex As Exception
 
                 End Try

@@ -338,6 +338,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari_p99
                         ' Latin and Arabic commas are stripped before Val. Example: "1,250,000"
                         ' gives 1250000. t2 must be read before the Dispose below.
                         DataGridView1.CurrentRow.Cells(5).Value = Val(Form_Budget_M_Hazine_JariE99.t2.Text.Replace(",", "").Replace("،", ""))
+                        BudgetGrid.SaveCell(DataGridView1, "budje_pishnahadi_hazinejari", index, 5)
 
                     Catch ex As Exception
 

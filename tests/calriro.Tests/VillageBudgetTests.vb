@@ -13,6 +13,7 @@ Public Class VillageBudgetTests
     ' The accounting window as the village entry opens it (NoeMali 3), for a user whose village
     ' rights row (Vorod_dehyari) gives every right, as Vorod_mali does outside the villages.
     Private Shared Function Village() As Opened
+        Rights = set_data.dtab
         Exec("delete from Vorod_dehyari where code=1", sys:=True)
         Dim cols = Query("select * from Vorod_dehyari where 1=0", sys:=True).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).Where(Function(c) Not {"code", "name", "ramze"}.Contains(c)).ToList()
         Exec("insert into Vorod_dehyari (code,name,ramze," & String.Join(",", cols) & ") values (1,N'test',@r," & String.Join(",", cols.Select(Function(c) "1")) & ")", sys:=True, args:={"@r", set_data.ramz})
@@ -23,6 +24,14 @@ Public Class VillageBudgetTests
         set_data.NameSalmali = "سال مالی :سال آزمایش"
         Return AccountingWindow.Open()
     End Function
+
+    ' The sign-in's rights row and kind, which the village window's start replaces, back for the next tests.
+    Private Shared Rights As DataTable
+    Private Shared Sub LeaveVillage(kind As Integer)
+        set_narmafzar.NoeMali = kind
+        set_data.dtab = Rights
+        set_data.NameSalmali = ""
+    End Sub
 
     Private Shared Sub Clear(y As Integer)
         For Each t In {"budje_date", "boje", "sanad1", "sanad2", "budje_pishnahadi_daramad", "budje_pishnahadi_hazinejari", "budje_pishnahadi_hazinejariE", "budje_masaref"}
@@ -58,6 +67,7 @@ Public Class VillageBudgetTests
     <Fact>
     Public Sub SavedVillageIsListed()
         ClearVillage()
+        Rights = set_data.dtab
         Try
             Using w = AccountingWindow.Open()
                 Dim listed As New List(Of String)
@@ -76,6 +86,8 @@ Public Class VillageBudgetTests
             End Using
         Finally
             ClearVillage()
+            ' The village window's save keeps its lookup in set_data.dtab, the sign-in's rights row.
+            set_data.dtab = Rights
         End Try
     End Sub
 
@@ -151,7 +163,7 @@ Public Class VillageBudgetTests
                 Clear(y)
             End Using
         Finally
-            set_narmafzar.NoeMali = kind
+            LeaveVillage(kind)
         End Try
         Assert.True(lines IsNot Nothing, "no rows: " & String.Join(" / ", seen))
         Dim got = lines.Rows.Cast(Of DataRow).Select(Function(r) r("code_h_t2").ToString().Trim() & ":" & CDec(r("jam_vosoli")).ToString("0")).ToArray()
@@ -185,7 +197,7 @@ Public Class VillageBudgetTests
                 Clear(y)
             End Using
         Finally
-            set_narmafzar.NoeMali = kind
+            LeaveVillage(kind)
         End Try
     End Sub
 
