@@ -11,7 +11,7 @@ Partial Public Class A_Frm_sal_mali
 
     Public code_sale_gabl As Integer
     Public cod As Integer
-    Private Encryptor As Encrypt
+    Private Encryptor As New Encrypt
 
 #Region "Send"
     Private Sub sabt()
@@ -65,8 +65,8 @@ Partial Public Class A_Frm_sal_mali
 
             Dim connection_string As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & set_data.buffer & "\" & sal & ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
             Dim dt_goroh As New DataTable
-            Dim da_excel As New OleDbDataAdapter("Select * From [goroh_hasab$]", connection_string)
             Try
+                Dim da_excel As New OleDbDataAdapter("Select * From [goroh_hasab$]", connection_string)
                 ' If the workbook cannot be opened, dt_goroh stays empty and the user gets the
                 ' same message as for a missing sheet.
                 da_excel.Fill(dt_goroh)
