@@ -362,13 +362,13 @@ Public Class Form_entakhab_hasab_asli
                 ' The WHERE clause matches the caller's current codes, so this update must run
                 ' before those codes are overwritten below. Moving the assignments above it would
                 ' match the new account and miss the row.
-                objDbfunctions.FunQry("update p_Eydi_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "' where name_Eydi=N'" & Replace(Trim(D_Frm_Av_Eydi.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Eydi.code_t & "' and code_m='" & D_Frm_Av_Eydi.code_m & "' and code_k='" & D_Frm_Av_Eydi.code_k & "' and code_g='" & D_Frm_Av_Eydi.code_g & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update p_Eydi_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "' where name_Eydi=N'" & Replace(Trim(D_Frm_Av_Eydi.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Eydi.code_t & "' and code_m='" & D_Frm_Av_Eydi.code_m & "' and code_k='" & D_Frm_Av_Eydi.code_k & "' and code_g='" & D_Frm_Av_Eydi.code_g & "' ", ClsFunction.DataType.DataTable)
                 D_Frm_Av_Eydi.TextBoxX3.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Eydi.TextBoxX2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                D_Frm_Av_Eydi.code_g = Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)
-                D_Frm_Av_Eydi.code_k = Val(DataGridView1.CurrentRow.Cells(5).Value.ToString)
-                D_Frm_Av_Eydi.code_m = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
-                D_Frm_Av_Eydi.code_t = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Eydi.code_g = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
+                D_Frm_Av_Eydi.code_k = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Eydi.code_m = Val(DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                D_Frm_Av_Eydi.code_t = Val(DataGridView1.CurrentRow.Cells(9).Value.ToString)
 
             End If
 
@@ -416,26 +416,26 @@ Public Class Form_entakhab_hasab_asli
             If active_form = "D_Frm_Av_marefi_vam" Then
                 ' The update comes before the code_* assignments for the same reason as in the
                 ' D_Frm_Eydi branch.
-                objDbfunctions.FunQry("update p_vam_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "' where name_vam=N'" & Replace(Trim(D_Frm_Av_Marefi_Vam.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Marefi_Vam.code_t & "' and code_m='" & D_Frm_Av_Marefi_Vam.code_m & "' and code_k='" & D_Frm_Av_Marefi_Vam.code_k & "' and code_g='" & D_Frm_Av_Marefi_Vam.code_g & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update p_vam_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "' where name_vam=N'" & Replace(Trim(D_Frm_Av_Marefi_Vam.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Marefi_Vam.code_t & "' and code_m='" & D_Frm_Av_Marefi_Vam.code_m & "' and code_k='" & D_Frm_Av_Marefi_Vam.code_k & "' and code_g='" & D_Frm_Av_Marefi_Vam.code_g & "' ", ClsFunction.DataType.DataTable)
 
                 D_Frm_Av_Marefi_Vam.TextBoxX3.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Marefi_Vam.TextBoxX2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                D_Frm_Av_Marefi_Vam.code_g = Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)
-                D_Frm_Av_Marefi_Vam.code_k = Val(DataGridView1.CurrentRow.Cells(5).Value.ToString)
-                D_Frm_Av_Marefi_Vam.code_m = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
-                D_Frm_Av_Marefi_Vam.code_t = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Marefi_Vam.code_g = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
+                D_Frm_Av_Marefi_Vam.code_k = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Marefi_Vam.code_m = Val(DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                D_Frm_Av_Marefi_Vam.code_t = Val(DataGridView1.CurrentRow.Cells(9).Value.ToString)
             End If
 
             If active_form = "D_Frm_Av_Sanavat" Then
                 ' The update comes before the code_* assignments for the same reason as in the
                 ' D_Frm_Eydi branch.
-                objDbfunctions.FunQry("update p_Sanavat_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "' where name_sanavat=N'" & Replace(Trim(D_Frm_Av_Sanavat.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Sanavat.code_t & "' and code_m='" & D_Frm_Av_Sanavat.code_m & "' and code_k='" & D_Frm_Av_Sanavat.code_k & "' and code_g='" & D_Frm_Av_Sanavat.code_g & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update p_Sanavat_estekhdam_hesab set  code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "', code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "', code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "' where name_sanavat=N'" & Replace(Trim(D_Frm_Av_Sanavat.TextBox2.Tag), "'", "''") & "' and  code_t='" & D_Frm_Av_Sanavat.code_t & "' and code_m='" & D_Frm_Av_Sanavat.code_m & "' and code_k='" & D_Frm_Av_Sanavat.code_k & "' and code_g='" & D_Frm_Av_Sanavat.code_g & "' ", ClsFunction.DataType.DataTable)
                 D_Frm_Av_Sanavat.TextBoxX3.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Sanavat.TextBoxX2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                D_Frm_Av_Sanavat.code_g = Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)
-                D_Frm_Av_Sanavat.code_k = Val(DataGridView1.CurrentRow.Cells(5).Value.ToString)
-                D_Frm_Av_Sanavat.code_m = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
-                D_Frm_Av_Sanavat.code_t = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Sanavat.code_g = Val(DataGridView1.CurrentRow.Cells(6).Value.ToString)
+                D_Frm_Av_Sanavat.code_k = Val(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                D_Frm_Av_Sanavat.code_m = Val(DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                D_Frm_Av_Sanavat.code_t = Val(DataGridView1.CurrentRow.Cells(9).Value.ToString)
             End If
 
             ' For the per-employment grids, the row is keyed by the name in the caller's text box
@@ -462,19 +462,19 @@ Public Class Form_entakhab_hasab_asli
             If active_form = "vam_Estekhdam" Then
                 D_Frm_Av_Marefi_Vam.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Marefi_Vam.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                objDbfunctions.FunQry("UPDATE p_vam_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "' where name_vam=N'" & Replace(Trim(D_Frm_Av_Marefi_Vam.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Marefi_Vam.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("UPDATE p_vam_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "' where name_vam=N'" & Replace(Trim(D_Frm_Av_Marefi_Vam.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Marefi_Vam.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
             End If
 
             If active_form = "Eydi_Estekhdam" Then
                 D_Frm_Av_Eydi.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Eydi.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                objDbfunctions.FunQry("UPDATE p_eydi_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "' where name_eydi=N'" & Replace(Trim(D_Frm_Av_Eydi.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Eydi.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("UPDATE p_eydi_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "' where name_eydi=N'" & Replace(Trim(D_Frm_Av_Eydi.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Eydi.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
             End If
 
             If active_form = "Sanavat_Estekhdam" Then
                 D_Frm_Av_Sanavat.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                 D_Frm_Av_Sanavat.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                objDbfunctions.FunQry("UPDATE p_sanavat_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "' where name_sanavat=N'" & Replace(Trim(D_Frm_Av_Sanavat.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Sanavat.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("UPDATE p_sanavat_estekhdam_hesab set code_g='" & Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) & "',code_k='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "',code_m='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "',code_t='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "' where name_sanavat=N'" & Replace(Trim(D_Frm_Av_Sanavat.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & Val(D_Frm_Av_Sanavat.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
             End If
 
             ' Only the code and name are passed, with no codes and no database write.
