@@ -98,8 +98,8 @@ Partial Public Class D_Frm_Av_Marefi_karkard
         End If
         If dt_d.Rows.Count > 0 Then
             For i As Integer = 0 To dt_d.Rows.Count - 1
-                ' The loop overwrites the shared office codes with each row. After the loop they
-                ' hold the last row's codes, and the FrmFlag delete below uses them.
+                ' The loop overwrites the session's office codes with each row; they are put back
+                ' after the loop.
                 code_a = dt_d.Rows(i)(0).ToString
                 code_sh = dt_d.Rows(i)(1).ToString
                 code_b = dt_d.Rows(i)(2).ToString
@@ -143,6 +143,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 cmd.ExecuteNonQuery()
             Next
         End If
+        code_a = co_a : code_sh = s_sh : code_b = co_b : code_da = co_d : code_dy = co_dy
 
         ' This runs before Tag is updated, so the flag row is matched on the old name.
         objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & code_karbar & " and code =N'" & Trim(TextBox2.Tag).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)

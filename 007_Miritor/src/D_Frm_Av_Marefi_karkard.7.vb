@@ -37,8 +37,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
         If dt_hesab_banki2.Rows.Count > 0 Then
 
-            ' The loop overwrites the shared set_data codes, so after the loop they hold the last
-            ' row's values and are not restored.
+            ' The loop overwrites the shared set_data codes; they are put back after the loop.
             For i As Integer = 0 To (dt_hesab_banki2.Rows.Count - 1)
                 set_data.code_a = dt_hesab_banki2.Rows(i)(0).ToString
                 set_data.code_sh = dt_hesab_banki2.Rows(i)(1).ToString
@@ -125,6 +124,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 End Try
             Next
         End If
+        set_data.code_a = hesab_banki2_a : set_data.code_sh = hesab_banki2_sh : set_data.code_b = hesab_banki2_b : set_data.code_da = hesab_banki2_da : set_data.code_dy = hesab_banki2_dy
 
         reset_khososiat()
         Try
