@@ -5345,7 +5345,7 @@ CREATE TABLE [dbo].[Table_ER_ZarayebParvane] (
 GO
 
 CREATE TABLE [dbo].[Table_P_zamayem] (
-    [name] nvarchar(200) NULL,
+    [name] varbinary(max) NULL,
     [name_file] nvarchar(200) NULL,
     [id] int NULL,
     [format] char(10) NULL,

@@ -5,7 +5,7 @@ Partial Public Class C_Frm_Etlate_persnel12
     Inherits System.Windows.Forms.Form
 
     Private dt As DataTable
-    Private dtab As DataTable
+    Private dtab As New DataTable
   
     Private s1 As String
     Private s2 As String

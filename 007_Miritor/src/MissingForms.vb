@@ -132,9 +132,12 @@ Public Class Frm_scanDeh
     End Sub
 End Class
 
+''' <summary>The staff window's attachments (its ضمائم button, once the person is saved): the
+''' attachments window on Table_P_zamayem, for the person the staff window shows.</summary>
 Public Class Form_zamayem
-    Inherits PayrollDialog
+    Inherits Form_zamayemDeh
     Public Sub New()
-        Text = "ضمائم"
+        FrmName = "اطلاعات پرسنلی"
+        CodeRadif = Trim(C_Frm_Etlate_persnel12.TextBox1.Text)
     End Sub
 End Class
