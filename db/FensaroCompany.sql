@@ -2059,7 +2059,8 @@ CREATE TABLE [dbo].[p_av_moarefi_taahodat] (
     [code_dy] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
-    [code_m3] int NULL DEFAULT ((0))
+    [code_m3] int NULL DEFAULT ((0)),
+    [AzHesabShaks] bit NOT NULL DEFAULT(0)
 )
 GO
 

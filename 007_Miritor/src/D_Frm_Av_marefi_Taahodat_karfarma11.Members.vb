@@ -1,7 +1,6 @@
 ''' <summary>
 ''' The toolbar's New/Save/Edit/Delete (F2/F4/F8/F5) on the employer-commitment window, routed to
 ''' the tab's own routine as the deductions window (D_Frm_Av_marefi_Kosorat1) routes them.
-''' Saving a commitment itself (first tab) has no routine in the code.
 ''' </summary>
 Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
@@ -32,7 +31,9 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
     Private Sub sabt_kol()
         If SabtAvamelBlocked("ثبت امکان پذیر نمی باشد لطفا با شرکت آلفا سیستم تماس بگیرید") Then Exit Sub
-        If TabControl2.SelectedTab Is TabItem3 Then
+        If TabControl2.SelectedTab Is TabItem1 Then
+            sabt_taahodat()
+        ElseIf TabControl2.SelectedTab Is TabItem3 Then
             sabt_khososiat()
         ElseIf TabControl2.SelectedTab Is TabItem2 Then
             If Not SaveToolStripButton.Enabled Then Exit Sub
