@@ -1,0 +1,210 @@
+Imports System.Reflection
+Imports Miritor
+
+' The council's setup jobs of issue 31: the fiscal year's licence check, posts, work-time items,
+' employer commitments, the severance reserve's account and the staff's attachments.
+Partial Public Class PayrollTests
+    ' "مدیریت سال مالی": a new year of the council is refused while the company holds no council
+    ' licence (sharcat), with the licence's message; no year is made. (1391: the years after 1395
+    ' first read the coding workbook, which Mono cannot open.)
+    <Fact>
+    Public Sub CouncilYearIsRefusedWithoutTheCouncilLicence()
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ایجادسالمالیToolStripMenuItem")),
+                Window(Of A_Frm_sal_mali)(Sub(f)
+                                              Click(f, "NewToolStripButton")
+                                              Field(Of Control)(f, "TextBoxX2").Text = "سال 1391"
+                                              Field(Of Control)(f, "TextBoxX3").Text = "1391/01/01"
+                                              Field(Of Control)(f, "TextBoxX4").Text = "1391/12/29"
+                                              Click(f, "SaveToolStripButton")
+                                              f.Close()
+                                          End Sub))
+        Assert.Contains(Shown, Function(m) m.Contains("تعداد دهیاری ها بیشتر از حد مجاز"))
+        Assert.Equal(0, Query("select code from p_sal_mali where shoro='1391/01/01' and code_dy=@p0", Scope).Rows.Count)
+    End Sub
+
+    ' "پست های سازمانی": a post of a unit made in "واحدهای سازمانی", the unit picked with F1,
+    ' saved with its code.
+    <Fact>
+    Public Sub PostIsSavedWithItsUnitAndCode()
+        Dim unit As String = "واحد " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim post As String = "پست " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "واحدهایسازمانیToolStripMenuItem")),
+                Window(Of B_Frm_Vahede_sazemani)(Sub(f)
+                                                     Click(f, "NewRootToolStripButton")
+                                                     Field(Of Control)(f, "TextBox2").Text = unit
+                                                     Click(f, "SaveToolStripButton")
+                                                     f.Close()
+                                                 End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "پستهایسازمانیToolStripMenuItem")),
+                Window(Of B_Frm_Poste_sazemani)(Sub(f)
+                                                    Click(f, "NewRootToolStripButton")
+                                                    Field(Of Control)(f, "TextBox2").Text = post
+                                                    Press(f, "TextBox6", Keys.F1)
+                                                End Sub),
+                Window(Of F1_Frm_vahed_sazemani)(Sub(picker)
+                                                     Field(Of Control)(picker, "TextBox3").Text = unit
+                                                     Dim tree As TreeView = Field(Of TreeView)(picker, "TreeView1")
+                                                     Invoke(picker, "TreeView1_KeyDown", tree, New KeyEventArgs(Keys.Enter))
+                                                 End Sub),
+                Window(Of B_Frm_Poste_sazemani)(Sub(f)
+                                                    Field(Of Control)(f, "Tcode").Text = "P-17"
+                                                    Click(f, "saveToolStripButton")
+                                                    f.Close()
+                                                End Sub))
+        Dim rows As DataTable = Query("select p.code,v.nod_name from p_poste_sazemani p join p_vahed_sazemani v on v.id=p.id_vahed and v.code_dy=p.code_dy where p.name_post=@p0 and p.code_dy=@p1", post, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("P-17", rows.Rows(0)("code").ToString().Trim())
+        Assert.Equal(unit, rows.Rows(0)("nod_name").ToString().Trim())
+    End Sub
+
+    ' "معرفی کارکرد": a work-time item is written for every council the company registered, and
+    ' the session stays in the council chosen in the picker.
+    <Fact>
+    Public Sub WorkTimeItemIsSavedForEveryCouncilAndTheCouncilStays()
+        Dim other As String = "t-miritor2"
+        Dim name As String = "اضافه کار " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim council As String = ""
+        Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,N'دهیاری دوم',1)", other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           Click(f, "NewToolStripButton")
+                                                           Field(Of Control)(f, "TextBox2").Text = name
+                                                           Click(f, "SaveToolStripButton")
+                                                           council = Miritor.set_data.code_dy
+                                                           f.Close()
+                                                       End Sub))
+        Finally
+            Query("delete from dehyari where code_dy=@p0", other)
+        End Try
+        Assert.Equal(Scope, council)
+        Dim rows As DataTable = Query("select code_dy from p_av_karkard where name_karkard=@p0 order by code_dy", name)
+        Assert.Equal({Scope, other}, rows.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).OrderBy(Function(c) c).ToArray())
+    End Sub
+
+    ' "معرفی تعهدات کارفرما": a commitment booked to the wages account (F1) and to an organisation
+    ' (F1), which "سازمانهای مرتبط" made under a branch of its own, is saved for the council.
+    <Fact>
+    Public Sub EmployerCommitmentIsSavedWithItsAccountAndOrganisation()
+        Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim organisation As String = "سازمان " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name As String = "بیمه سهم کارفرما " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سازمانهایمرتبطToolStripMenuItem1")),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Tab(f, "TabControl1", "TabItem2")
+                                             Click(f, "NewToolStripButton")
+                                             Field(Of Control)(f, "TextboxX_fensaroAll2").Text = branch
+                                             Field(Of Control)(f, "TextboxX3").Focus()
+                                             Invoke(f, "TextboxX_chekadAll3_KeyDown", Field(Of Control)(f, "TextboxX3"), New KeyEventArgs(Keys.F1))
+                                         End Sub),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) Pick(picker, "701001")),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Click(f, "SaveToolStripButton")
+                                             Tab(f, "TabControl1", "TabItem1")
+                                             Click(f, "NewToolStripButton")
+                                             Field(Of Control)(f, "TextboxX_chekadAll8").Text = organisation
+                                             Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = 3
+                                             Invoke(f, "Textbox3_KeyDown", Field(Of Control)(f, "TextBox3"), New KeyEventArgs(Keys.F1))
+                                         End Sub),
+                Window(Of F1_Frm_ShobeA)(Sub(picker)
+                                             Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
+                                             ClickRow(grid, 2, branch)
+                                             Invoke(picker, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(2, grid.CurrentRow.Index))
+                                         End Sub),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Click(f, "SaveToolStripButton")
+                                             f.Close()
+                                         End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیتعهداتکارفرماToolStripMenuItem")),
+                Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f)
+                                                                   Tab(f, "TabControl2", "TabItem1")
+                                                                   Click(f, "NewToolStripButton")
+                                                                   Field(Of Control)(f, "TextBox2").Text = name
+                                                                   Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
+                                                                   Press(f, "TextBoxX3", Keys.F1)
+                                                               End Sub),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) Pick(picker, "701001")),
+                Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f) Press(f, "TextBoxX9", Keys.F1)),
+                Window(Of F1_Frm_Sazeman)(Sub(picker) Pick(picker, branch)),
+                Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f)
+                                                                   Click(f, "SaveToolStripButton")
+                                                                   f.Close()
+                                                               End Sub))
+        Dim rows As DataTable = Query("select t.noe_taahodat,t.code_g,t.code_k,t.code_m,s.name_sazeman from p_av_moarefi_taahodat t join p_sazeman s on s.code_sazeman=t.code_sazeman and s.code_dy=t.code_dy where t.name_taahodat=@p0 and t.code_dy=@p1", name, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("حکمی", rows.Rows(0)("noe_taahodat").ToString().Trim())
+        Assert.Equal({7, 1, 1}, {1, 2, 3}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+        Assert.Equal(organisation, rows.Rows(0)("name_sazeman").ToString().Trim())
+    End Sub
+
+    ' "معرفی ذخیره سنوات": the severance reserve's account picked with F1 from the council's chart
+    ' is saved with the account's codes.
+    <Fact>
+    Public Sub SeveranceReserveIsSavedWithThePickedAccount()
+        Dim name As String = "سنوات " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیذخیرهسنواتToolStripMenuItem")),
+                Window(Of D_Frm_Av_Sanavat)(Sub(f)
+                                                Click(f, "NewToolStripButton")
+                                                Field(Of Control)(f, "TextBox2").Text = name
+                                                Field(Of ComboBox)(f, "ComboBox4").SelectedIndex = 0
+                                                Press(f, "TextBoxX3", Keys.F1)
+                                            End Sub),
+                Window(Of Form_entakhab_hasab_asli)(Sub(picker) Pick(picker, "701001")),
+                Window(Of D_Frm_Av_Sanavat)(Sub(f)
+                                                Click(f, "SaveToolStripButton")
+                                                f.Close()
+                                            End Sub))
+        Dim rows As DataTable = Query("select code_g,code_k,code_m,code_t from p_av_moarefi_Sanavat where name_Sanavat=@p0", name)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal({7, 1, 1, 0}, {0, 1, 2, 3}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+    End Sub
+
+    ' "اطلاعات پرسنل", ضمائم: a file chosen in the attachments window of a new person is stored
+    ' for that person and listed.
+    <Fact>
+    Public Sub StaffAttachmentIsStoredForThePerson()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim file As String = Path.Combine(Path.GetTempPath(), "مدرک" & code & ".pdf")
+        IO.File.WriteAllBytes(file, {37, 80, 68, 70, 45, 49})
+        Dim listed As New List(Of String)
+        Dim attachments As Form_zamayem = Nothing
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
+                                                      Click(f, "NewToolStripButton")
+                                                      Field(Of Control)(f, "TextBox1").Text = code
+                                                      Field(Of Control)(f, "TextBox2").Text = "زهرا"
+                                                      Field(Of Control)(f, "TextBox3").Text = "احمدی"
+                                                      Field(Of Control)(f, "TextBox10").Text = "00" & code & "13"
+                                                      Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = 0
+                                                      Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
+                                                      Click(f, "ToolStripButton10")
+                                                  End Sub),
+                Window(Of Form_zamayem)(Sub(f)
+                                            attachments = f
+                                            Click(f, "ButtonX14")
+                                        End Sub),
+                New Stage With {.Ready = Function() Front() IsNot Nothing AndAlso Front().GetType().Assembly Is GetType(Form).Assembly,
+                                .Act = Sub()
+                                           ' The file's name typed in the open dialog, and its Open button.
+                                           Dim dialog As FileDialog = Field(Of FileDialog)(attachments, "OpenFileDialog1")
+                                           Dim all As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                           CType(GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(dialog), Control).Text = file
+                                           GetType(FileDialog).GetMethod("OnClickOpenSaveButton", all).Invoke(dialog, {GetType(FileDialog).GetField("openSaveButton", all).GetValue(dialog), EventArgs.Empty})
+                                       End Sub},
+                Window(Of Form_zamayem)(Sub(f)
+                                            Dim grid As Object = Field(Of Object)(f, "GridEX1")
+                                            Dim rows As DataTable = CType(grid.GetType().GetProperty("DataSource").GetValue(grid), DataTable)
+                                            listed.AddRange(rows.Rows.Cast(Of DataRow).Select(Function(r) r("name_file").ToString().Trim()))
+                                            f.Close()
+                                        End Sub),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
+                                                      Click(f, "SaveToolStripButton")
+                                                      f.Close()
+                                                  End Sub))
+        Dim stored As DataTable = Query("select name,format from Table_P_zamayem where CodeRadif=@p0 and code_dy=@p1", code, Scope)
+        Assert.True(stored.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal({37, 80, 68, 70, 45, 49}, CType(stored.Rows(0)("name"), Byte()).Select(Function(b) CInt(b)).ToArray())
+        Assert.Equal("pdf", stored.Rows(0)("format").ToString().Trim())
+        Assert.Equal({"مدرک" & code}, listed.ToArray())
+    End Sub
+End Class
