@@ -2064,7 +2064,8 @@ CREATE TABLE [dbo].[p_av_moarefi_taahodat] (
     [code_dy] nvarchar(50) NULL,
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
-    [code_m3] int NULL DEFAULT ((0))
+    [code_m3] int NULL DEFAULT ((0)),
+    [AzHesabShaks] bit NOT NULL DEFAULT(0)
 )
 GO
 
@@ -3484,7 +3485,8 @@ CREATE TABLE [dbo].[p_poste_sazemani] (
     [code_da] char(10) NULL,
     [code_dy] nvarchar(50) NULL,
     [name_vahed] nvarchar(200) NULL,
-    [flag] bit NULL DEFAULT ((0))
+    [flag] bit NULL DEFAULT ((0)),
+    [code] nvarchar(50) NOT NULL DEFAULT('')
 )
 GO
 
@@ -5353,7 +5355,7 @@ CREATE TABLE [dbo].[Table_ER_ZarayebParvane] (
 GO
 
 CREATE TABLE [dbo].[Table_P_zamayem] (
-    [name] nvarchar(200) NULL,
+    [name] varbinary(max) NULL,
     [name_file] nvarchar(200) NULL,
     [id] int NULL,
     [format] char(10) NULL,
@@ -6002,9 +6004,7 @@ GO
 CREATE VIEW [dbo].[p_Ev_Ahkam_Moshakhasat_show] AS SELECT      p_Ev_Ahkam_Moshakhasat.code_p, dbo.p_Ev_Ahkam_Moshakhasat.sh_hokm, dbo.p_Ev_Ahkam_Moshakhasat.code_shogle, dbo.p_Ev_Ahkam_Moshakhasat.date_sodor, dbo.p_Ev_Ahkam_Moshakhasat.name_hokm,     p_Ev_Ahkam_Moshakhasat.code_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.code_post, dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.code_markaz_hazine,    p_Ev_Ahkam_Moshakhasat.date_estakhdam, dbo.p_Ev_Ahkam_Moshakhasat.noe_khadmat, dbo.p_Ev_Ahkam_Moshakhasat.date_ejra, dbo.p_Ev_Ahkam_Moshakhasat.date_atabar, dbo.p_Ev_Ahkam_Moshakhasat.sharh,     p_Ev_Ahkam_Moshakhasat.flag, dbo.p_Ev_Ahkam_Moshakhasat.sabt, dbo.p_estekhdam.noe_estekhdam, dbo.p_estekhdam.code_estekhdam, dbo.p_poste_sazemani.name_post, dbo.p_Ev_Ahkam_Moshakhasat.olaviat,     p_vahed_sazemani.nod_name AS name_vahed, dbo.p_shogl.name_shogl, dbo.p_mahal.name_mahal, dbo.p_Ev_Anvae_Hokm.noe AS noe_hokm, dbo.p_Ev_Anvae_Hokm.zaman, dbo.p_Ev_Anvae_Hokm.vaziat,    p_etlate_persnel.name_p, dbo.p_etlate_persnel.family_p, dbo.p_etlate_persnel.name_p + N' ' + dbo.p_etlate_persnel.family_p AS name_k, dbo.p_Ev_Ahkam_Moshakhasat.code_a, dbo.p_Ev_Ahkam_Moshakhasat.code_sh,   p_Ev_Ahkam_Moshakhasat.code_b, dbo.p_Ev_Ahkam_Moshakhasat.code_da, dbo.p_Ev_Ahkam_Moshakhasat.code_dy, dbo.p_Ev_Ahkam_Moshakhasat.NoeKar, dbo.p_Ev_Ahkam_Moshakhasat.Sabege,   p_Ev_Ahkam_Moshakhasat.Shagel, dbo.p_Ev_Ahkam_Moshakhasat.SabegeDehtar,dbo.p_Ev_Ahkam_Moshakhasat.Shagelkh, dbo.p_Ev_Ahkam_Moshakhasat.TedadDeh, dbo.p_Ev_Ahkam_Moshakhasat.NoeEsar, dbo.p_Ev_Ahkam_Moshakhasat.DarsadJanbazi, dbo.p_Ev_Ahkam_Moshakhasat.sanavatsal , dbo.p_Ev_Ahkam_Moshakhasat.sanavatmah, dbo.p_Ev_Ahkam_Moshakhasat.sanavatroz ,dbo.p_Ev_Ahkam_Moshakhasat.Tabage,dbo.p_Ev_Ahkam_Moshakhasat.ChEstekhdamDaem,dbo.p_Ev_Ahkam_Moshakhasat.Troz, dbo.p_etlate_persnel.tahol  FROM          p_mahal RIGHT OUTER JOIN       p_Ev_Ahkam_Moshakhasat ON dbo.p_mahal.code_dy = dbo.p_Ev_Ahkam_Moshakhasat.code_dy AND dbo.p_mahal.code_da = dbo.p_Ev_Ahkam_Moshakhasat.code_da AND     p_mahal.code_b = dbo.p_Ev_Ahkam_Moshakhasat.code_b AND dbo.p_mahal.code_sh = dbo.p_Ev_Ahkam_Moshakhasat.code_sh AND dbo.p_mahal.code_a = dbo.p_Ev_Ahkam_Moshakhasat.code_a AND       p_mahal.code_mahal = dbo.p_Ev_Ahkam_Moshakhasat.code_mahal_khadmat LEFT OUTER JOIN      p_Ev_Anvae_Hokm ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_Ev_Anvae_Hokm.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_Ev_Anvae_Hokm.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_Ev_Anvae_Hokm.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_Ev_Anvae_Hokm.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_Ev_Anvae_Hokm.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.name_hokm = dbo.p_Ev_Anvae_Hokm.anvan LEFT OUTER JOIN      p_etlate_persnel ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_etlate_persnel.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_etlate_persnel.code_da AND       p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_etlate_persnel.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_etlate_persnel.code_sh AND       p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_etlate_persnel.code_a AND dbo.p_Ev_Ahkam_Moshakhasat.code_p = dbo.p_etlate_persnel.code_p LEFT OUTER JOIN    p_estekhdam ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_estekhdam.code_dy AND dbo.p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_estekhdam.code_da AND    p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_estekhdam.code_b AND dbo.p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_estekhdam.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_estekhdam.code_a AND     p_Ev_Ahkam_Moshakhasat.code_estakhdam = dbo.p_estekhdam.code_estekhdam LEFT OUTER JOIN        p_vahed_sazemani INNER JOIN       p_poste_sazemani ON dbo.p_vahed_sazemani.id = dbo.p_poste_sazemani.id_vahed AND dbo.p_vahed_sazemani.code_a = dbo.p_poste_sazemani.code_a AND      p_vahed_sazemani.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_vahed_sazemani.code_b = dbo.p_poste_sazemani.code_b AND dbo.p_vahed_sazemani.code_da = dbo.p_poste_sazemani.code_da AND      p_vahed_sazemani.code_dy = dbo.p_poste_sazemani.code_dy ON dbo.p_Ev_Ahkam_Moshakhasat.code_dy = dbo.p_poste_sazemani.code_dy AND       p_Ev_Ahkam_Moshakhasat.code_da = dbo.p_poste_sazemani.code_da AND dbo.p_Ev_Ahkam_Moshakhasat.code_b = dbo.p_poste_sazemani.code_b AND       p_Ev_Ahkam_Moshakhasat.code_sh = dbo.p_poste_sazemani.code_sh AND dbo.p_Ev_Ahkam_Moshakhasat.code_a = dbo.p_poste_sazemani.code_a AND     p_Ev_Ahkam_Moshakhasat.code_post = dbo.p_poste_sazemani.id LEFT OUTER JOIN     p_shogl ON dbo.p_Ev_Ahkam_Moshakhasat.code_shogle = dbo.p_shogl.code_shogl
 GO
 
--- The code ALTERs this view at start once it has added code; until then
--- those columns read NULL here.
-CREATE VIEW [dbo].[p_poste_sazemani_show] AS SELECT        dbo.p_poste_sazemani.code_post, dbo.p_poste_sazemani.id, dbo.p_poste_sazemani.parentId, dbo.p_poste_sazemani.sath, dbo.p_poste_sazemani.name_post, dbo.p_poste_sazemani.id_vahed,                          dbo.p_vahed_sazemani.nod_name AS name_vahed, dbo.p_poste_sazemani.sharh, dbo.p_poste_sazemani.code_a, dbo.p_poste_sazemani.code_sh, dbo.p_poste_sazemani.code_b,                           dbo.p_poste_sazemani.code_da, dbo.p_poste_sazemani.code_dy, NULL AS [code]  FROM            dbo.p_poste_sazemani LEFT OUTER JOIN                         dbo.p_vahed_sazemani ON dbo.p_poste_sazemani.code_dy = dbo.p_vahed_sazemani.code_dy AND dbo.p_poste_sazemani.code_da = dbo.p_vahed_sazemani.code_da AND                          dbo.p_poste_sazemani.code_b = dbo.p_vahed_sazemani.code_b AND dbo.p_poste_sazemani.code_sh = dbo.p_vahed_sazemani.code_sh AND                         dbo.p_poste_sazemani.code_a = dbo.p_vahed_sazemani.code_a AND dbo.p_poste_sazemani.id_vahed = dbo.p_vahed_sazemani.id
+CREATE VIEW [dbo].[p_poste_sazemani_show] AS SELECT        dbo.p_poste_sazemani.code_post, dbo.p_poste_sazemani.id, dbo.p_poste_sazemani.parentId, dbo.p_poste_sazemani.sath, dbo.p_poste_sazemani.name_post, dbo.p_poste_sazemani.id_vahed,                          dbo.p_vahed_sazemani.nod_name AS name_vahed, dbo.p_poste_sazemani.sharh, dbo.p_poste_sazemani.code_a, dbo.p_poste_sazemani.code_sh, dbo.p_poste_sazemani.code_b,                           dbo.p_poste_sazemani.code_da, dbo.p_poste_sazemani.code_dy, dbo.p_poste_sazemani.code  FROM            dbo.p_poste_sazemani LEFT OUTER JOIN                         dbo.p_vahed_sazemani ON dbo.p_poste_sazemani.code_dy = dbo.p_vahed_sazemani.code_dy AND dbo.p_poste_sazemani.code_da = dbo.p_vahed_sazemani.code_da AND                          dbo.p_poste_sazemani.code_b = dbo.p_vahed_sazemani.code_b AND dbo.p_poste_sazemani.code_sh = dbo.p_vahed_sazemani.code_sh AND                         dbo.p_poste_sazemani.code_a = dbo.p_vahed_sazemani.code_a AND dbo.p_poste_sazemani.id_vahed = dbo.p_vahed_sazemani.id
 GO
 
 -- The code ALTERs this view at start once it has added KilidKhososi, KilidOmomi, NameLatin, ShenaseMaliyati, sh_egtasadi; until then
