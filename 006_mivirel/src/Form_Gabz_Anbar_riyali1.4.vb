@@ -42,7 +42,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
 
     ''' <summary>Adds an empty line after the last one once the last line has an item and an amount.</summary>
     Private Sub insert2()
-        If Trim(TextBox10.Text) <> "" Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        If sabt_shode() Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
         If DataGridView1.CurrentCell.RowIndex <> DataGridView1.Rows.Count - 1 Then Exit Sub
         If Trim(DataGridView1.CurrentRow.Cells(3).Value & "") = "" Or Val(DataGridView1.CurrentRow.Cells(8).Value & "") <= 0 Then Exit Sub
         Dim cmd As New SqlCommand("insert into g_anbar2 (salmali,code_g,r,tadad,mab_v,code_a,noe) values (@salmali,@code_g,@r,@tadad,@mab_v,@code_a,@noe)", Form_voroda.con)

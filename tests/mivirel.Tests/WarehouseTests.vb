@@ -15,14 +15,16 @@ Public Class WarehouseTests
         Return CInt(Sql("select count(*) from FrmFlag where FrmName=@p0 and CodeKarbar=@p1", form, User))
     End Function
 
-    ''' <summary>Writes a goods receipt through its window: date, description (Enter), one line, Save.</summary>
-    Private Shared Sub Receipt(f As Form, tadad As Integer, mab As Integer)
+    ''' <summary>Writes a goods receipt through its window: date, description (Enter), its lines of item 11, Save.</summary>
+    Private Shared Sub Receipt(f As Form, ParamArray lines As Integer())
         SetText(f, "TextBox2", "1402/05/01")
         SetText(f, "TextBox15", "خرید سیمان")
         Press(Member(f, "TextBox15"), Keys.Enter)
-        Cell(Grid(f), 0, 3, "11")
-        Cell(Grid(f), 0, 8, tadad)
-        Cell(Grid(f), 0, 9, mab)
+        For r As Integer = 0 To lines.Length \ 2 - 1
+            Cell(Grid(f), r, 3, "11")
+            Cell(Grid(f), r, 8, lines(2 * r))
+            Cell(Grid(f), r, 9, lines(2 * r + 1))
+        Next
         Click(f, "SaveToolStripButton")
     End Sub
 
@@ -36,22 +38,25 @@ Public Class WarehouseTests
     Public Sub GoodsReceiptIsWrittenAndRegisteredAndHoldsItsLockWhileOpen()
         Records.Base()
         ClearDocuments()
-        Dim seen As New List(Of String), locked As Integer
+        Dim seen As New List(Of String), locked As Integer, shown As Integer
         Dim t = Answer(seen)
         Try
             Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
                 Sub(f)
-                    Receipt(f, 4, 2500)
+                    Receipt(f, 4, 2500, 2, 3000)
                     locked = Locks("Form_Gabz_Anbar_riyali1")
+                    shown = Grid(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Val(r.Cells(8).Value & "") > 0)
                 End Sub)
         Finally
             t.Stop()
         End Try
         Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)), String.Join(" / ", seen))
-        Assert.Equal(10000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and code_g=1", CInt(Year))))
-        ' The empty line Enter left after the first is dropped on registering.
+        Assert.Equal(16000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and code_g=1", CInt(Year))))
+        ' Both typed lines are written and shown; the empty line Enter left after the last is dropped on registering.
+        Assert.Equal(2, shown)
         Assert.Equal(11, CInt(Sql("select code_k from g_anbar2 where salmali=@p0 and code_g=1 and tadad=4 and mab_v=2500", CInt(Year))))
-        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_g=1", CInt(Year))))
+        Assert.Equal(11, CInt(Sql("select code_k from g_anbar2 where salmali=@p0 and code_g=1 and r=2 and tadad=2 and mab_v=3000", CInt(Year))))
+        Assert.Equal(2, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_g=1", CInt(Year))))
         ' The receipt is locked to this user while its window is open, and freed when it closes.
         Assert.Equal(1, locked)
         Assert.Equal(0, Locks("Form_Gabz_Anbar_riyali1"))
