@@ -274,6 +274,36 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub AssetOpeningBalancesAreWrittenWithTheirAssetNumbersAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore_amval")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dore_amval)(Sub() Item(Main, "موجودیاولدورهمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 6, 500000)
+                    Cell(Grid(f), 1, 1, "21")
+                    Cell(Grid(f), 1, 6, 700000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select min(cast(Sabt as int)) from mojode_aval_dore_amval where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        ' Two desks of the warehouse, each one asset under its own number; the empty line Enter left is dropped.
+        Assert.Equal(2, CInt(Sql("select count(*) from mojode_aval_dore_amval where code=1 and code_k=21 and code_a=@p0 and tadad=1 and name_k=@p1", CStr(Anbar), "میز")))
+        Assert.Equal(1200000, CInt(Sql("select sum(cast(mablag_k as float)) from mojode_aval_dore_amval where code=1")))
+        Dim first = CInt(Sql("select sh_amval from mojode_aval_dore_amval where code=1 and r=1 and mablag_v='500000'"))
+        Assert.True(first > 0)
+        Assert.Equal(first + 1, CInt(Sql("select sh_amval from mojode_aval_dore_amval where code=1 and r=2 and mablag_v='700000'")))
+    End Sub
+
+    <Fact>
     Public Sub OpeningBalancesLoadLastYearsClosingStock()
         Records.Base(900, "1401")
         Records.Base()
