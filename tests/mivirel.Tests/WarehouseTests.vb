@@ -304,6 +304,36 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub UnitsAssetOpeningBalancesAreWrittenWithTheirAccountsAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore_amval_vahedha")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dore_amval_vahedha)(Sub() Item(Main, "موجودیاولدورهاموالواحدهاToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox3", "1402/01/05")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 3, 9001)
+                    Cell(Grid(f), 0, 4, 1)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 9, 1)
+                    Cell(Grid(f), 0, 10, 650000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select min(cast(Sabt as int)) from mojode_aval_dore_amval_vahedha where code=1")), String.Join(" / ", seen))
+        ' The desk, asset 9001, used by the unit 101/1 under the asset account 102/1.
+        Assert.Equal(650000, CInt(Sql("select mablag_k from mojode_aval_dore_amval_vahedha where code=1 and code_k=21 and sh_amval=9001 and code_k_m=102 and code_m_m=1 and code_k_t=101 and code_m_t=1 and code_a=@p0", CStr(Anbar))))
+        Assert.Equal(1, CInt(Sql("select count(*) from mojode_aval_dore_amval_vahedha where code=1")))
+    End Sub
+
+    <Fact>
     Public Sub OpeningBalancesLoadLastYearsClosingStock()
         Records.Base(900, "1401")
         Records.Base()
