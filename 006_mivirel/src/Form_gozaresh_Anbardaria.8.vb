@@ -1,7 +1,14 @@
 ' The warehouse reports' tool bar: Print builds the report of the tab shown (stock and flow of
 ' goods print_1, transfers print_2, receipts and issues print_3), Back closes, and Clear filter
-' empties the tab's range boxes.
+' empties the tab's range boxes. The choices open on their first items, which Print reads by
+' text (a choice left empty matched none, and the receipts tab printed nothing).
 Partial Class Form_gozaresh_Anbardaria
+
+    Private Sub Form_gozaresh_Anbardaria_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        For Each c As ComboBox In {ComboBox13, c1, c2}
+            If c.SelectedIndex < 0 Then c.SelectedIndex = 0
+        Next
+    End Sub
 
     Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         If TabControl1.SelectedTab Is TabItem2 Then

@@ -4,6 +4,12 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class mojode_a_dAnbarGardania
     Inherits ReportClass
 
+    Public Overrides ReadOnly Property SourceName() As String
+        Get
+            Return "mojode_aval_dore"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "mojode_a_dAnbarGardania.rpt"

@@ -155,7 +155,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             if (t == "-" && Peek.Length > 0 && char.IsDigit(Peek[0])) { object n = -Number(Peek); next++; return r => n; }
             if (t.StartsWith("{") && t.EndsWith("}"))
             {
-                string field = t.Substring(1, t.Length - 2);
+                string field = t.Substring(1, t.Length - 2).Trim();
                 int dot = field.LastIndexOf('.');
                 string column = field.Substring(dot + 1);
                 return r =>

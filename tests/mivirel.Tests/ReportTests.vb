@@ -14,23 +14,29 @@ Public Class ReportTests
     <Fact>
     Public Sub WarehouseReportPrintsTheReceiptsOfTheTabsWarehouse()
         Records.Base()
-        Dim printed As String = Nothing
+        WarehouseTests.ClearDocuments()
+        Dim printed As String = Nothing, rows As DataTable = Nothing
         Dim t = Answer()
         Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) WarehouseTests.Receipt(f, 4, 2500, 2, 3000))
+            ' The receipts tab with its default choices (receipts, summary), for the one warehouse.
             Within(Of Form_gozaresh_Anbardaria)(Sub() Item(Main, "گزارشانبارداریToolStripMenuItem1").PerformClick(),
                 Sub(f)
                     CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem3"), DevComponents.DotNetBar.TabItem)
-                    CType(Member(f, "c2"), ComboBox).SelectedIndex = 0
-                    CType(Member(f, "c1"), ComboBox).SelectedIndex = 0
                     SetText(f, "t1", CStr(Anbar))
                     SetText(f, "t2", "انبار مرکزی")
                     SetText(f, "t3", CStr(Anbar))
-                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) printed = Formula(g))
+                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
+                        Sub(g)
+                            printed = Formula(g)
+                            rows = PrintedRows(g)
+                        End Sub)
                 End Sub)
         Finally
             t.Stop()
         End Try
-        Assert.Contains("{g_anbar.noe}='a'", printed)
         Assert.Contains("{g_anbar.code_a} =" & Anbar, printed)
+        ' Receipt 1's two lines, as g_anbar holds them.
+        Assert.Equal({"1|11|4|2500", "1|11|2|3000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"code_g", "code_k", "tadad", "mab_v"}.Select(Function(c) Trim(r(c) & "")))).ToArray())
     End Sub
 End Class

@@ -194,6 +194,11 @@ Module SignedIn
         Assert.True(shown, GetType(T).Name & " did not open")
     End Sub
 
+    ''' <summary>The rows the report viewer shows (its first tab's grid).</summary>
+    Function PrintedRows(viewer As Form) As DataTable
+        Return CType(CType(CType(Member(viewer, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0), DataGridView).DataSource, DataTable)
+    End Function
+
     ''' <summary>Clicks a menu item, tool button or button of a form, as the user does.</summary>
     Sub Click(f As Object, name As String)
         Dim c = Member(f, name)

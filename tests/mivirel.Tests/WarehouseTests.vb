@@ -16,7 +16,7 @@ Public Class WarehouseTests
     End Function
 
     ''' <summary>Writes a goods receipt through its window: date, description (Enter), its lines of item 11, Save.</summary>
-    Private Shared Sub Receipt(f As Form, ParamArray lines As Integer())
+    Friend Shared Sub Receipt(f As Form, ParamArray lines As Integer())
         SetText(f, "TextBox2", "1402/05/01")
         SetText(f, "TextBox15", "خرید سیمان")
         Press(Member(f, "TextBox15"), Keys.Enter)
@@ -28,8 +28,8 @@ Public Class WarehouseTests
         Click(f, "SaveToolStripButton")
     End Sub
 
-    Private Shared Sub ClearDocuments()
-        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar"}
+    Friend Shared Sub ClearDocuments()
+        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar", "mojode_aval_dore_amval", "mojode_aval_dore_amval_vahedha"}
             Sql("delete from " & t & " where salmali=@p0", CInt(Year))
         Next
     End Sub
@@ -188,7 +188,7 @@ Public Class WarehouseTests
             AssetReceipt()
             Within(Of Form_gozarsh_amval)(Sub() Item(Main, "گزارشاموالToolStripMenuItem").PerformClick(),
                 Sub(f) Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
-                    Sub(g) rows = CType(CType(Member(g, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0), DataGridView).DataSource))
+                    Sub(g) rows = PrintedRows(g)))
         Finally
             t.Stop()
         End Try
@@ -249,6 +249,48 @@ Public Class WarehouseTests
         Assert.Equal("سیمان", Sql("select name_k from anbargardanik where salmali=@p0 and code=1 and tadad=5 and mablag_k=12000 and code_k_g=1 and code_k_k=1", CInt(Year)))
     End Sub
 
+    ''' <summary>Writes the warehouse's opening balance of 10 bags at 2,000 through its window.</summary>
+    Private Shared Sub OpeningBalance()
+        Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "TextBox2", "1402/01/01")
+                SetText(f, "TextBox6", CStr(Anbar))
+                Press(Member(f, "TextBox6"), Keys.Enter)
+                Cell(Grid(f), 0, 1, "11")
+                Cell(Grid(f), 0, 4, 10)
+                Cell(Grid(f), 0, 5, 2000)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockCountPrintsTheOpeningBalanceOfItsNumber()
+        Records.Base()
+        Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim rows As DataTable = Nothing
+        Dim t = Answer()
+        Try
+            OpeningBalance()
+            Within(Of Form_anbargardani)(Sub() Item(Main, "لیستانبارکردانیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/12/29")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 9)
+                    Cell(Grid(f), 0, 5, 2000)
+                    Click(f, "SaveToolStripButton")
+                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) rows = PrintedRows(g))
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        ' Its layout reads mojode_aval_dore, the lines of the year's document of the list's number.
+        Dim line = rows.Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"11", "10", "20000", Anbar.ToString()}, {"code_k", "tadad", "mablag_k", "code_a"}.Select(Function(c) Trim(line(c) & "")).ToArray())
+    End Sub
+
     <Fact>
     Public Sub OpeningBalancesAreWrittenAndRegistered()
         Records.Base()
@@ -256,16 +298,7 @@ Public Class WarehouseTests
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "TextBox2", "1402/01/01")
-                    SetText(f, "TextBox6", CStr(Anbar))
-                    Press(Member(f, "TextBox6"), Keys.Enter)
-                    Cell(Grid(f), 0, 1, "11")
-                    Cell(Grid(f), 0, 4, 10)
-                    Cell(Grid(f), 0, 5, 2000)
-                    Click(f, "SaveToolStripButton")
-                End Sub)
+            OpeningBalance()
         Finally
             t.Stop()
         End Try
