@@ -1295,6 +1295,20 @@ SELECT DISTINCT i.code, 0, 0, 0, 0, 0, 0, 0, 0 FROM inserted AS i
 WHERE i.code IS NOT NULL AND NOT EXISTS (SELECT 1 FROM dbo.falag_form AS f WHERE f.salmali = i.code)
 GO
 
+-- Each fiscal year has the default-account rows (pish_farz) its readers expect, which the defaults
+-- window (Form_pish_farzea) edits and nothing in the code inserts; a year gets them, the sub-account
+-- (code2) not yet chosen, when its sal_mali row is inserted, as the accounting program's year
+-- creation writes its own: r 1 ledger 101 and by ledger 301, 601-603, 701-703, 803 (read by code1),
+-- r 2 and 3 ledger 104, r 4 and 5 ledger 110, r 6 ledger 301 (read by r, as 104/110/301 + code2).
+CREATE TRIGGER [dbo].[sal_mali_pish_farz] ON [dbo].[sal_mali] AFTER INSERT AS
+INSERT INTO dbo.pish_farz (salmali, r, name_h, code1, code2)
+SELECT DISTINCT i.code, p.r, N'', p.code1, N'' FROM inserted AS i CROSS JOIN
+(SELECT 1 AS r, 101 AS code1 UNION ALL SELECT 2, 104 UNION ALL SELECT 3, 104 UNION ALL SELECT 4, 110 UNION ALL SELECT 5, 110
+ UNION ALL SELECT 6, 301 UNION ALL SELECT 7, 601 UNION ALL SELECT 8, 602 UNION ALL SELECT 9, 603 UNION ALL SELECT 10, 701
+ UNION ALL SELECT 11, 702 UNION ALL SELECT 12, 703 UNION ALL SELECT 13, 803) AS p
+WHERE i.code IS NOT NULL AND NOT EXISTS (SELECT 1 FROM dbo.pish_farz AS f WHERE f.salmali = i.code)
+GO
+
 CREATE TABLE [dbo].[sanad1] (
     [salmali] int NULL,
     [code_s] int NULL,

@@ -73,6 +73,72 @@ Public Class DefinitionTests
         End Try
     End Sub
 
+    Private Shared Sub Tab(f As Form, name As String)
+        CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, name), DevComponents.DotNetBar.TabItem)
+    End Sub
+
+    <Fact>
+    Public Sub GoodsGroupAndItemAreDefinedThroughTheGoodsWindow()
+        Records.Base()
+        Sql("delete from kala where salmali=@p0", CInt(Year))
+        Sql("delete from groh_kala where salmali=@p0", CInt(Year))
+        Sql("delete from vahed_kala where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_vahad_kala_a)(Sub() Item(Main, "vahad_kala").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox1", "عدد")
+                    Run(f, "Button1_Click", Nothing, EventArgs.Empty)
+                End Sub)
+            Within(Of Form_tarif_kala_a)(Sub() Item(Main, "tarif_kala").PerformClick(),
+                Sub(f)
+                    Tab(f, "TabItem1")
+                    SetText(f, "TextBox1", "2")
+                    SetText(f, "TextBox2", "اثاثیه")
+                    CType(Member(f, "ComboBox2"), ComboBox).SelectedIndex = 1
+                    Click(f, "SaveToolStripButton")
+                    Tab(f, "TabItem2")
+                    SetText(f, "TextBox5", "2")
+                    SetText(f, "TextBox7", "1")
+                    SetText(f, "TextBox6", "میز")
+                    CType(Member(f, "ComboBox1"), ComboBox).Text = "عدد"
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        ' Group 2 holds assets; its item 1 is the desk, code 21.
+        Assert.True(CBool(Sql("select amval from groh_kala where salmali=@p0 and code=2 and name=@p1", CInt(Year), "اثاثیه")), String.Join(" / ", seen))
+        Assert.True("میز|عدد" = CStr(Sql("select rtrim(name2)+'|'+rtrim(vahad) from kala where salmali=@p0 and code1='2' and code2='1' and code_k=21", CInt(Year))), String.Join(" / ", seen))
+    End Sub
+
+    <Fact>
+    Public Sub LedgerAndSubAccountAreDefinedThroughTheChartWindow()
+        Records.Base()
+        Sql("delete from hasab_kol where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_tarif_hasab_a)(Sub() Item(Main, "tarif_sarfasl").PerformClick(),
+                Sub(f)
+                    Tab(f, "TabItem1")
+                    SetText(f, "TextBox1", "101")
+                    SetText(f, "TextBox2", "واحدها")
+                    Click(f, "SaveToolStripButton")
+                    Tab(f, "TabItem2")
+                    SetText(f, "TextBox14", "101")
+                    SetText(f, "TextBox11", "3")
+                    SetText(f, "TextBox4", "واحد اداری")
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal("واحدها", CStr(Sql("select rtrim(name) from hasab_kol where salmali=@p0 and code=101", CInt(Year))))
+        Assert.True("واحد اداری" = CStr(Sql("select rtrim(name2) from hasab_moein where salmali=@p0 and code1=101 and code2='3'", CInt(Year))), String.Join(" / ", seen))
+    End Sub
+
     <Fact>
     Public Sub CompanyDetailsAreStoredAndTheMainWindowShowsTheName()
         Connect()
@@ -93,15 +159,18 @@ Public Class DefinitionTests
 
     <Fact>
     Public Sub DefaultAccountIsChosenFromItsLedgersSubAccounts()
-        Records.Base()
-        ' The year's default rows: the assets' ledger 102, its sub-account not yet chosen.
+        ' A new year (Records.Base writes its sal_mali row) gets its default rows, none chosen.
+        Connect()
         Sql("delete from pish_farz where salmali=@p0", CInt(Year))
-        Sql("insert into pish_farz (salmali, r, name_h, code1, code2) values (@p0, 18, @p1, 102, '')", CInt(Year), "حساب اموال")
+        Records.Base()
+        Dim listed As Integer
         Dim t = Answer()
         Try
             Within(Of Form_pish_farzea)(Sub() Item(Main, "مقادیرپیشفرضToolStripMenuItem").PerformClick(),
                 Sub(f)
                     Dim grid = CType(Member(f, "DataGridView2"), DataGridView)
+                    listed = grid.Rows.Count
+                    ' Row r 1, ledger 101.
                     grid.CurrentCell = grid.Rows(0).Cells(3)
                     Within(Of Form_entakhab_moein)(Sub() Press(grid, Keys.F1),
                         Sub(m)
@@ -113,6 +182,7 @@ Public Class DefinitionTests
         Finally
             t.Stop()
         End Try
-        Assert.Equal("1", Sql("select code2 from pish_farz where salmali=@p0 and r=18", CInt(Year)).ToString().Trim())
+        Assert.Equal(13, listed)
+        Assert.Equal("1", Sql("select code2 from pish_farz where salmali=@p0 and r=1 and code1=101", CInt(Year)).ToString().Trim())
     End Sub
 End Class
