@@ -15,19 +15,21 @@ Public Class WarehouseTests
         Return CInt(Sql("select count(*) from FrmFlag where FrmName=@p0 and CodeKarbar=@p1", form, User))
     End Function
 
-    ''' <summary>Writes a goods receipt through its window: date, description (Enter), one line, Save.</summary>
-    Private Shared Sub Receipt(f As Form, tadad As Integer, mab As Integer)
+    ''' <summary>Writes a goods receipt through its window: date, description (Enter), its lines of item 11, Save.</summary>
+    Friend Shared Sub Receipt(f As Form, ParamArray lines As Integer())
         SetText(f, "TextBox2", "1402/05/01")
         SetText(f, "TextBox15", "خرید سیمان")
         Press(Member(f, "TextBox15"), Keys.Enter)
-        Cell(Grid(f), 0, 3, "11")
-        Cell(Grid(f), 0, 8, tadad)
-        Cell(Grid(f), 0, 9, mab)
+        For r As Integer = 0 To lines.Length \ 2 - 1
+            Cell(Grid(f), r, 3, "11")
+            Cell(Grid(f), r, 8, lines(2 * r))
+            Cell(Grid(f), r, 9, lines(2 * r + 1))
+        Next
         Click(f, "SaveToolStripButton")
     End Sub
 
-    Private Shared Sub ClearDocuments()
-        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar"}
+    Friend Shared Sub ClearDocuments()
+        For Each t In {"g_anbar1", "g_anbar2", "havale_a1", "havale_a2", "mojode_aval_dore", "entegal_anbar", "mojode_aval_dore_amval", "mojode_aval_dore_amval_vahedha"}
             Sql("delete from " & t & " where salmali=@p0", CInt(Year))
         Next
     End Sub
@@ -36,22 +38,25 @@ Public Class WarehouseTests
     Public Sub GoodsReceiptIsWrittenAndRegisteredAndHoldsItsLockWhileOpen()
         Records.Base()
         ClearDocuments()
-        Dim seen As New List(Of String), locked As Integer
+        Dim seen As New List(Of String), locked As Integer, shown As Integer
         Dim t = Answer(seen)
         Try
             Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
                 Sub(f)
-                    Receipt(f, 4, 2500)
+                    Receipt(f, 4, 2500, 2, 3000)
                     locked = Locks("Form_Gabz_Anbar_riyali1")
+                    shown = Grid(f).Rows.Cast(Of DataGridViewRow).Count(Function(r) Val(r.Cells(8).Value & "") > 0)
                 End Sub)
         Finally
             t.Stop()
         End Try
         Assert.True(CBool(Sql("select sabt from g_anbar1 where salmali=@p0 and code_a=@p1 and code_g=1", CInt(Year), Anbar)), String.Join(" / ", seen))
-        Assert.Equal(10000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and code_g=1", CInt(Year))))
-        ' The empty line Enter left after the first is dropped on registering.
+        Assert.Equal(16000, CInt(Sql("select sum_k from g_anbar1 where salmali=@p0 and code_g=1", CInt(Year))))
+        ' Both typed lines are written and shown; the empty line Enter left after the last is dropped on registering.
+        Assert.Equal(2, shown)
         Assert.Equal(11, CInt(Sql("select code_k from g_anbar2 where salmali=@p0 and code_g=1 and tadad=4 and mab_v=2500", CInt(Year))))
-        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_g=1", CInt(Year))))
+        Assert.Equal(11, CInt(Sql("select code_k from g_anbar2 where salmali=@p0 and code_g=1 and r=2 and tadad=2 and mab_v=3000", CInt(Year))))
+        Assert.Equal(2, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and code_g=1", CInt(Year))))
         ' The receipt is locked to this user while its window is open, and freed when it closes.
         Assert.Equal(1, locked)
         Assert.Equal(0, Locks("Form_Gabz_Anbar_riyali1"))
@@ -183,7 +188,7 @@ Public Class WarehouseTests
             AssetReceipt()
             Within(Of Form_gozarsh_amval)(Sub() Item(Main, "گزارشاموالToolStripMenuItem").PerformClick(),
                 Sub(f) Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
-                    Sub(g) rows = CType(CType(Member(g, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0), DataGridView).DataSource))
+                    Sub(g) rows = PrintedRows(g)))
         Finally
             t.Stop()
         End Try
@@ -244,6 +249,48 @@ Public Class WarehouseTests
         Assert.Equal("سیمان", Sql("select name_k from anbargardanik where salmali=@p0 and code=1 and tadad=5 and mablag_k=12000 and code_k_g=1 and code_k_k=1", CInt(Year)))
     End Sub
 
+    ''' <summary>Writes the warehouse's opening balance of 10 bags at 2,000 through its window.</summary>
+    Private Shared Sub OpeningBalance()
+        Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
+            Sub(f)
+                SetText(f, "TextBox2", "1402/01/01")
+                SetText(f, "TextBox6", CStr(Anbar))
+                Press(Member(f, "TextBox6"), Keys.Enter)
+                Cell(Grid(f), 0, 1, "11")
+                Cell(Grid(f), 0, 4, 10)
+                Cell(Grid(f), 0, 5, 2000)
+                Click(f, "SaveToolStripButton")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockCountPrintsTheOpeningBalanceOfItsNumber()
+        Records.Base()
+        Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
+        Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
+        Dim rows As DataTable = Nothing
+        Dim t = Answer()
+        Try
+            OpeningBalance()
+            Within(Of Form_anbargardani)(Sub() Item(Main, "لیستانبارکردانیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/12/29")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 9)
+                    Cell(Grid(f), 0, 5, 2000)
+                    Click(f, "SaveToolStripButton")
+                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) rows = PrintedRows(g))
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        ' Its layout reads mojode_aval_dore, the lines of the year's document of the list's number.
+        Dim line = rows.Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"11", "10", "20000", Anbar.ToString()}, {"code_k", "tadad", "mablag_k", "code_a"}.Select(Function(c) Trim(line(c) & "")).ToArray())
+    End Sub
+
     <Fact>
     Public Sub OpeningBalancesAreWrittenAndRegistered()
         Records.Base()
@@ -251,21 +298,72 @@ Public Class WarehouseTests
         Dim seen As New List(Of String)
         Dim t = Answer(seen)
         Try
-            Within(Of Form_mojode_aval_dorea_r1)(Sub() Item(Main, "موجودیاولدورهریالیToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "TextBox2", "1402/01/01")
-                    SetText(f, "TextBox6", CStr(Anbar))
-                    Press(Member(f, "TextBox6"), Keys.Enter)
-                    Cell(Grid(f), 0, 1, "11")
-                    Cell(Grid(f), 0, 4, 10)
-                    Cell(Grid(f), 0, 5, 2000)
-                    Click(f, "SaveToolStripButton")
-                End Sub)
+            OpeningBalance()
         Finally
             t.Stop()
         End Try
         Assert.True(CBool(Sql("select Sabt from mojode_aval_dore where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
         Assert.Equal(20000, CInt(Sql("select mablag_k from mojode_aval_dore where salmali=@p0 and code=1 and code_k=11 and tadad=10", CInt(Year))))
+    End Sub
+
+    <Fact>
+    Public Sub AssetOpeningBalancesAreWrittenWithTheirAssetNumbersAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore_amval")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dore_amval)(Sub() Item(Main, "موجودیاولدورهمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 6, 500000)
+                    Cell(Grid(f), 1, 1, "21")
+                    Cell(Grid(f), 1, 6, 700000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select min(cast(Sabt as int)) from mojode_aval_dore_amval where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
+        ' Two desks of the warehouse, each one asset under its own number; the empty line Enter left is dropped.
+        Assert.Equal(2, CInt(Sql("select count(*) from mojode_aval_dore_amval where code=1 and code_k=21 and code_a=@p0 and tadad=1 and name_k=@p1", CStr(Anbar), "میز")))
+        Assert.Equal(1200000, CInt(Sql("select sum(cast(mablag_k as float)) from mojode_aval_dore_amval where code=1")))
+        Dim first = CInt(Sql("select sh_amval from mojode_aval_dore_amval where code=1 and r=1 and mablag_v='500000'"))
+        Assert.True(first > 0)
+        Assert.Equal(first + 1, CInt(Sql("select sh_amval from mojode_aval_dore_amval where code=1 and r=2 and mablag_v='700000'")))
+    End Sub
+
+    <Fact>
+    Public Sub UnitsAssetOpeningBalancesAreWrittenWithTheirAccountsAndRegistered()
+        Records.Base()
+        Sql("delete from mojode_aval_dore_amval_vahedha")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dore_amval_vahedha)(Sub() Item(Main, "موجودیاولدورهاموالواحدهاToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox3", "1402/01/05")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 3, 9001)
+                    Cell(Grid(f), 0, 4, 1)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 9, 1)
+                    Cell(Grid(f), 0, 10, 650000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(CBool(Sql("select min(cast(Sabt as int)) from mojode_aval_dore_amval_vahedha where code=1")), String.Join(" / ", seen))
+        ' The desk, asset 9001, used by the unit 101/1 under the asset account 102/1.
+        Assert.Equal(650000, CInt(Sql("select mablag_k from mojode_aval_dore_amval_vahedha where code=1 and code_k=21 and sh_amval=9001 and code_k_m=102 and code_m_m=1 and code_k_t=101 and code_m_t=1 and code_a=@p0", CStr(Anbar))))
+        Assert.Equal(1, CInt(Sql("select count(*) from mojode_aval_dore_amval_vahedha where code=1")))
     End Sub
 
     <Fact>
