@@ -240,10 +240,48 @@ Partial Public Class Form_sanad_ha1a
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then TextBox2.Focus()
     End Sub
 
-    ' The keys the toolbar names: F7 the print preview, F8 taking the posting back.
+    ' The keys the toolbar names: F5 deleting the voucher, F7 the print preview, F8 taking the posting back.
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox2.KeyUp, TextBox3.KeyUp, BindingNavigator1.KeyUp
+        If e.KeyCode = Keys.F5 Then del()
         If e.KeyCode = Keys.F7 Then print(0)
         If e.KeyCode = Keys.F8 Then b_sabt()
+    End Sub
+
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        del()
+    End Sub
+
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
+        print(0)
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the shown voucher after asking, with the right to delete vouchers (as the deleted-voucher
+    ''' window's del does): its header, lines and cost-centre rows are first kept in Sanad1Del, Sanad2Del
+    ''' and Sanad2Delmarkazhazine under the time of the deletion (DelTime), which "اسناد حذف شده" lists
+    ''' and Form_sanad_ha1Del opens; the deletion is logged as the window's other actions are.
+    ''' </summary>
+    Private Sub del()
+        If Val(TextBox1.Text) = 0 Then Exit Sub
+        If Not set_data.TestDastrasi("ثبت اسناد", "سند حسابداری", "حذف") Then Exit Sub
+        If Pmsgbox.ShowMessage(1, "آیا می خواهید سند شماره " & TextBox1.Text & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Const key As String = " code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+        Dim code_s As Integer = CInt(Val(TextBox1.Text))
+        Dim delTime As String = Now.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+        Const lines As String = "salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,code_t2,code_goroh,code_zirgoroh,code_m1,code_m2,code_m3,noe_atf,name_h_m,chek,dae_ch,vagh,sh_atf"
+        SanadTable("insert into Sanad1Del (noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,Ersal,DelTime)" &
+                   " select noe,salmali,code_s,Atf,date_s,sharh,taraz,sabt_m,sabt_g,code_a,code_sh,code_b,code_da,code_dy,0,@DelTime from sanad1 where" & key, "@code_s", code_s, "@DelTime", delTime)
+        SanadTable("insert into Sanad2Del (" & lines & ",Ersal,DelTime) select " & lines & ",0,@DelTime from sanad2 where" & key, "@code_s", code_s, "@DelTime", delTime)
+        SanadTable("insert into Sanad2Delmarkazhazine select * from sanad2markazhazine where" & key, "@code_s", code_s)
+        For Each t As String In {"sanad2markazhazine", "sanad2", "sanad1"}
+            SanadTable("delete from " & t & " where" & key, "@code_s", code_s)
+        Next
+        SanadTable("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali,code_a,code_sh,code_b,code_da,code_dy)" &
+                   " values (@code_k,@name_k,N'سند',@code_s,@date_s,N'حذف',@date_amal,@time_amal,'',@salmali,@code_a,@code_sh,@code_b,@code_da,@code_dy)",
+                   "@code_k", Val(set_data.code), "@name_k", Trim(set_data.name_karbar), "@code_s", code_s, "@date_s", Trim(TextBox2.Text),
+                   "@date_amal", set_data.date_roze & "", "@time_amal", Trim(Form_Main_mali_a1.ToolStripTextBox2.Text))
+        id = 0
+        ne()
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click

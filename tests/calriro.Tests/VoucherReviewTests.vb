@@ -7,14 +7,12 @@ Public Class VoucherReviewTests
         SignedIn.Connect()
     End Sub
 
-    Private Shared Sub Voucher(y As Integer, s As Integer, sharh As String, amount As Integer, Optional del As String = Nothing)
-        Dim t1 = If(del Is Nothing, "sanad1", "Sanad1Del"), t2 = If(del Is Nothing, "sanad2", "Sanad2Del")
-        Dim extra = If(del Is Nothing, "", ",DelTime"), value = If(del Is Nothing, "", ",@t")
-        Exec("insert into " & t1 & " (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe" & extra & ",code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,@n,1,0,1,0" & value & ",'0','0','0','0','0')",
-             args:={"@y", y, "@s", s, "@d", set_data.date_roze, "@n", sharh, "@t", If(del, "")})
+    Private Shared Sub Voucher(y As Integer, s As Integer, sharh As String, amount As Integer)
+        Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,@n,1,0,1,0,'0','0','0','0','0')",
+             args:={"@y", y, "@s", s, "@d", set_data.date_roze, "@n", sharh})
         For Each side In {({1, amount, 0}), ({2, 0, amount})}
-            Exec("insert into " & t2 & " (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,sharh_articl,mab_bad,mab_bas" & extra & ",code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@r,'101001',1,1,1,0,0,@n,@b,@c" & value & ",'0','0','0','0','0')",
-                 args:={"@y", y, "@s", s, "@r", side(0), "@n", sharh, "@b", side(1), "@c", side(2), "@t", If(del, "")})
+            Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,sharh_articl,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@r,'101001',1,1,1,0,0,@n,@b,@c,'0','0','0','0','0')",
+                 args:={"@y", y, "@s", s, "@r", side(0), "@n", sharh, "@b", side(1), "@c", side(2)})
         Next
     End Sub
 
@@ -48,23 +46,40 @@ Public Class VoucherReviewTests
         End Using
     End Sub
 
-    ' "اسناد حذف شده" lists the year's deleted vouchers; one opens with its lines.
+    ' A voucher typed and saved in the voucher window, its print preview (پیش نمایش چاپ) showing
+    ' its lines, is deleted there with F5: it leaves the year's vouchers, and "اسناد حذف شده" lists
+    ' it with its totals; it opens with its lines.
     <Fact>
     Public Sub DeletedVoucherIsListedAndOpened()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            Exec("delete from Sanad1Del where salmali=@y and code_dy='0'; delete from Sanad2Del where salmali=@y and code_dy='0'", args:={"@y", y})
-            Voucher(y, 3, "سند حذفی", 4000, "2024-03-01 10:00:00")
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'; delete from Sanad1Del where salmali=@y and code_dy='0'; delete from Sanad2Del where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "صندوق", 1, 1, 1)
+            Account(y, "بستانکاران", 3, 1, 1)
+            Dim seen As New List(Of String)
+            Dim code_s = TypedVoucher(w.Form, "سند حذفی", {({"101001", "5", "4000"}), ({"301001", "6", "4000"})}, seen)
+            Dim previewed As DataTable = Nothing
+            seen.AddRange(Working(w.Item("سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
+                Sub(f)
+                    Ctl(Of Control)(f, "TextBox1").Text = code_s.ToString()
+                    seen.AddRange(Working(Item(f, "ToolStripButton9"), "Form_gozaresh",
+                        Sub(g) previewed = CType(Member(g, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(t) t.TableName = "chap_sanad")))
+                    Raise(Ctl(Of Control)(f, "TextBox1"), "OnKeyUp", New KeyEventArgs(Keys.F5))
+                End Sub))
+            Assert.True(previewed IsNot Nothing, String.Join(" / ", seen))
+            Dim printed = previewed.Rows.Cast(Of DataRow).Select(Function(r) r("code_hk").ToString().Trim() & ":" & CDec(r("mab")).ToString("0")).ToList()
+            Assert.True(printed.Contains("101:4000") And printed.Contains("301:-4000"), String.Join(" / ", printed))
+            Assert.Equal(0, Query("select code_s from sanad1 where salmali=@y and code_dy='0' union all select code_s from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Count)
             Dim listed As String = ""
             Dim shown As String = ""
-            Dim seen = ClickThrough(w.Item("ButtonItem56"),
+            seen.AddRange(ClickThrough(w.Item("ButtonItem56"),
                 Sub(f)
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                    listed = String.Join(";", Rows(g).Select(Function(r) r(0) & " " & r(2) & " " & Val(r(4))))
-                    Choose(g, Function(r) Bound(r, "code_s") = "3")
+                    listed = String.Join(";", Rows(g).Select(Function(r) r(0) & " " & r(2) & " " & Val(r(4)) & " " & Val(r(5))))
+                    Choose(g, Function(r) Bound(r, "code_s") = code_s.ToString())
                 End Sub,
-                Sub(v) shown = Val(Ctl(Of Control)(v, "TextBox5").Text.Replace(",", "")) & " " & Ctl(Of DataGridView)(v, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-            Assert.Equal("3 سند حذفی 4000", listed)
+                Sub(v) shown = Val(Ctl(Of Control)(v, "TextBox5").Text.Replace(",", "")) & " " & Ctl(Of DataGridView)(v, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)))
+            Assert.True(listed = code_s & " سند حذفی 4000 4000", listed & " / " & String.Join(" / ", seen))
             Assert.True(shown = "4000 2", shown & " / " & String.Join(" / ", seen))
         End Using
     End Sub
