@@ -75,7 +75,7 @@ Public Class Form_darj_sanad_khali1
             Pmsgbox.ShowMessage(1, "درج سند انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End Try
-        objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali)values( " & Val(set_data.code) & " , '" & Trim(set_data.name_karbar).Replace("'", "''") & "' , 'سند' , " & Val(TextBox1.Text) & " , '" & count & "' , 'درج سند' , '" & Convert.ToString(set_data.date_roze).Replace("'", "''") & "' , '" & Trim(Form_Main_mali_a1.ToolStripTextBox2.Text).Replace("'", "''") & "',''," & Val(set_data.id_salmali) & " ) ")
+        objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali, code_a, code_sh, code_b, code_da, code_dy)values( " & Val(set_data.code) & " , '" & Trim(set_data.name_karbar).Replace("'", "''") & "' , 'سند' , " & Val(TextBox1.Text) & " , '" & count & "' , 'درج سند' , '" & Convert.ToString(set_data.date_roze).Replace("'", "''") & "' , '" & Trim(Form_Main_mali_a1.ToolStripTextBox2.Text).Replace("'", "''") & "',''," & Val(set_data.id_salmali) & ", '" & set_data.code_a & "', '" & set_data.code_sh & "', '" & set_data.code_b & "', '" & set_data.code_da & "', '" & set_data.code_dy & "' ) ")
         bar()
     End Sub
 End Class

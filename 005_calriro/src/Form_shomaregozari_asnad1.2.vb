@@ -1,7 +1,6 @@
 Option Compare Text
 
 Imports System.Data.SqlClient
-Imports Fensaro
 
 
 Partial Public Class Form_shomaregozari_asnad1
@@ -344,7 +343,7 @@ Partial Public Class Form_shomaregozari_asnad1
             ' The audit row is written after either branch, even if the batch failed, because a
             ' failure only shows a message. sh_m_as receives the start number and date_m_as the
             ' shift text.
-            Call objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali)values( " & Val(code) & " , '" & Trim(name_karbar).Replace("'", "''") & "' , 'سند' , " & Val(TextBox1.Text) & " , '" & Trim(TextBox2.Text).Replace("'", "''") & "' , 'شماره گذاری مجدد' , '" & date_roze & "' , '" & Trim(Form_Main_mali_a1.ToolStripTextBox2.Text).Replace("'", "''") & "',''," & id_salmali & " ) ")
+            Call objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali, code_a, code_sh, code_b, code_da, code_dy)values( " & Val(code) & " , '" & Trim(name_karbar).Replace("'", "''") & "' , 'سند' , " & Val(TextBox1.Text) & " , '" & Trim(TextBox2.Text).Replace("'", "''") & "' , 'شماره گذاری مجدد' , '" & date_roze & "' , '" & Trim(Form_Main_mali_a1.ToolStripTextBox2.Text).Replace("'", "''") & "',''," & id_salmali & ", '" & code_a & "', '" & code_sh & "', '" & code_b & "', '" & code_da & "', '" & code_dy & "' ) ")
 
             Call bar()
 

@@ -177,12 +177,7 @@ Public Class JobTests
     <Fact>
     Public Sub VouchersAreRenumberedByDateWhileTheWaitWindowShows()
         Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'", args:={"@y", Year})
-        ' sanad2.CodeSEtebar and daramadIRSabt, whose voucher numbers follow too, are made by Fensaro's start (Frm_vorod's SetDatabase).
-        If Not Query("select * from sanad2 where 1=0").Columns.Contains("CodeSEtebar") Then Exec("ALTER TABLE sanad2 ADD CodeSEtebar int NOT NULL DEFAULT(0)")
-        If IsDBNull(Query("select object_id('daramadIRSabt')").Rows(0)(0)) Then
-            Exec("CREATE TABLE [dbo].[daramadIRSabt]([IDNo] [float] NULL,[EDate] [datetime] NULL,[HNo] [float] NULL,[HName] [nvarchar](255) NULL,[Type] [float] NULL,[Amount] [float] NULL,[DType] [float] NULL,[DDate] [datetime] NULL,[DNo] [float] NULL,[RCode] [float] NULL,[Revenue_Name] [nvarchar](50) NULL,[ANo] [nvarchar](255) NULL,[Bank_name] [nvarchar](50) NULL,[Total] [float] NULL,[Descrip] [nvarchar](500) NULL,[RV0510] [nvarchar](255) NULL,[RV0511] [nvarchar](255) NULL,[code_dy] [nvarchar](10) NULL,[salmali] [int] NULL,[code_s] [int] NULL,[IdUser] [int] NULL)")
-            Exec("ALTER TABLE daramadIRSabt ADD NoeA int NOT NULL DEFAULT(2)")
-        End If
+        RenumberedByFensarosStart()
         SeedVoucher(910, 200)
         SeedVoucher(905, 100)
         Exec("update sanad1 set date_s='1403/03/01' where salmali=@y and code_s=905 and code_dy='0'", args:={"@y", Year})

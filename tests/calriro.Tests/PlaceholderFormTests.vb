@@ -165,11 +165,13 @@ Public Class PlaceholderFormTests
         End Using
     End Sub
 
-    ' "درج سند خالی": two blank vouchers after voucher 1 move vouchers 2 and 3, with their lines, to 4 and 5.
+    ' "درج سند خالی": two blank vouchers after voucher 1 move vouchers 2 and 3, with their lines, to 4
+    ' and 5; the activity report lists the insertion after voucher 1.
     <Fact>
     Public Sub BlankVouchersAreInsertedAfterAVoucher()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
+            RenumberedByFensarosStart()
             Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
             For Each s In {1, 2, 3}
                 Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})
@@ -188,8 +190,45 @@ Public Class PlaceholderFormTests
             Assert.True(numbers("sanad1").SequenceEqual({1, 4, 5}), String.Join(" / ", seen))
             Assert.Equal({1, 4, 5}, numbers("sanad2"))
             Assert.Equal(3D, CDec(Query("select mab_bad from sanad2 where salmali=@y and code_s=5 and code_dy='0'", args:={"@y", y}).Rows(0)(0)))
+            Assert.True(Activity(w).Contains("درج سند:1"), String.Join(" / ", seen))
         End Using
     End Sub
+
+    ' "شماره گذاری مجدد" with a start number and no shift closes the gaps from that number on:
+    ' vouchers 1, 5 and 9 become 1, 2 and 3, their lines with them; the activity report lists it.
+    <Fact>
+    Public Sub VouchersAreRenumberedWithoutGaps()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            RenumberedByFensarosStart()
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            For Each s In {1, 5, 9}
+                Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})
+                Exec("insert into sanad2 (salmali,code_s,r,code_g,code_k,code_m,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,1,1,1,1,@s,0,'0','0','0','0','0')", args:={"@y", y, "@s", s})
+            Next
+            Dim listed As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem16"),
+                Sub(f)
+                    TypeIn(f, "TextBox1", "5")
+                    Press(f, "ButtonX1")
+                    listed = String.Join(";", Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(0)))
+                End Sub)
+            Dim lines = Query("select code_s,mab_bad from sanad2 where salmali=@y and code_dy='0' order by code_s", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & CDec(r(1)).ToString("0"))
+            Assert.True(listed = "1;2;3", listed & " / " & String.Join(" / ", seen))
+            Assert.Equal({"1:1", "2:5", "3:9"}, lines.ToArray())
+            Assert.Contains("شماره گذاری مجدد:5", Activity(w))
+        End Using
+    End Sub
+
+    ' The rows of "گزارش عملکرد کاربران" (every user and action of the year), each as action:number.
+    Private Shared Function Activity(w As AccountingWindow.Opened) As String()
+        Dim rows As DataTable = Nothing
+        Dim seen = ClickThrough(w.Item("ButtonItem39"),
+            Sub(f) Press(f, "PrintToolStripButton"),
+            Sub(g) rows = CType(CType(Member(g, "CrystalReportViewer1"), Control).Controls.OfType(Of TabControl)().Single().TabPages(0).Controls.OfType(Of DataGridView)().Single().DataSource, DataTable))
+        Assert.True(rows IsNot Nothing, String.Join(" / ", seen))
+        Return rows.Rows.Cast(Of DataRow).Select(Function(r) r("amal").ToString().Trim() & ":" & r("sh_m_as").ToString().Trim()).ToArray()
+    End Function
 
     ' The chart's "آدرس" of a ledger account: its holder's name, national number and address are
     ' kept for that account (AddressAll), and show again when it is opened.
