@@ -7,7 +7,8 @@ Public Class YearEndTests
     End Sub
 
     ' A year made and chosen in the fiscal-year window gets its default accounts; "محاسبه" in the
-    ' year end closes a revenue balance of that year against the first of them.
+    ' year end closes a revenue balance of that year against the first of them, and Save keeps
+    ' that closing as the year's next voucher (noe 1) with those lines.
     <Fact>
     Public Sub RevenueIsClosedAgainstTheYearsResultAccount()
         Dim main = MainWindow()
@@ -37,8 +38,11 @@ Public Class YearEndTests
                                Sub(f)
                                    Click(Item(f, "ToolStripButton3"))
                                    closing.AddRange(Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(Trim(r.Cells(0).Value & "") & ":" & r.Cells(2).Value & ":" & r.Cells(3).Value)))
+                                   Click(Item(f, "SaveToolStripButton"))
                                End Sub)
             Assert.True({"601001:6500:0", "510010:0:6500"}.SequenceEqual(closing), String.Join(" / ", closing) & " | " & String.Join(" / ", seen))
+            Dim saved = Query("select d.code_h_m,d.mab_bad,d.mab_bas from sanad1 s join sanad2 d on d.salmali=s.salmali and d.code_s=s.code_s and d.code_dy=s.code_dy where s.salmali=@y and s.code_s=2 and s.noe=1 and s.code_dy='0' order by d.r", args:={"@y", y})
+            Assert.Equal({"601001:6500:0", "510010:0:6500"}, saved.Rows.Cast(Of DataRow).Select(Function(r) Trim(r(0) & "") & ":" & CDec(r(1)).ToString("0") & ":" & CDec(r(2)).ToString("0")).ToArray())
         Finally
             For Each t In {"sal_mali where code=@y and", "sanad1 where salmali=@y and", "sanad2 where salmali=@y and", "pish_farz where salmali=@y and", "kol_hasab where salmali=@y and", "moein_hasab where salmali=@y and"}
                 Exec("delete from " & t & org, args:={"@y", y})
