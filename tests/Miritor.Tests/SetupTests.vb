@@ -64,8 +64,11 @@ Partial Public Class PayrollTests
         Dim other As String = "t-miritor2"
         Dim name As String = "اضافه کار " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim council As String = ""
+        Dim councils As String() = Nothing
         Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,N'دهیاری دوم',1)", other)
         Try
+            ' Every registered council of the company, the test's second one among them.
+            councils = Query("select code_dy from dehyari where sabt='1'").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).OrderBy(Function(c) c).ToArray()
             Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
                     Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
                                                            Click(f, "NewToolStripButton")
@@ -79,7 +82,8 @@ Partial Public Class PayrollTests
         End Try
         Assert.Equal(Scope, council)
         Dim rows As DataTable = Query("select code_dy from p_av_karkard where name_karkard=@p0 order by code_dy", name)
-        Assert.Equal({Scope, other}, rows.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).OrderBy(Function(c) c).ToArray())
+        Assert.Contains(other, councils)
+        Assert.Equal(councils, rows.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).OrderBy(Function(c) c).ToArray())
     End Sub
 
     ' "معرفی تعهدات کارفرما": a commitment booked to the wages account (F1) and to an organisation
