@@ -27,4 +27,15 @@ Partial Public Class Form_Kh_Daryaft2
         Form_entakhab_hasab_asli.ShowDialog()
         Form_entakhab_hasab_asli.noe = 0
     End Sub
+
+    ''' <summary>
+    ''' The cash (t13) and cheque (t16) amounts are grouped by thousands and the total t17 (which
+    ''' the user cannot type) follows them with the cash rows tf, as on its twin Form_Kh_Pardakht1.
+    ''' </summary>
+    Private Sub t13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t13.TextChanged, t16.TextChanged
+        Dim t As Control = CType(sender, Control)
+        t.Text = Format(Val(Replace(t.Text, ",", "")), "###,###,###,###,###,###")
+        CType(sender, DevComponents.DotNetBar.Controls.TextBoxX).SelectionStart = Len(t.Text)
+        t17.Text = Val(Replace(t13.Text, ",", "")) + Val(Replace(t16.Text, ",", "")) + Val(Replace(tf.Text, ",", ""))
+    End Sub
 End Class

@@ -247,10 +247,11 @@ Public Class JobTests
         Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
     End Sub
 
-    ' A cash receipt through "دریافت" is saved by Save (sabt): the header the cash amount made
-    ' (daryaft1) gets the payer and income accounts chosen in the account picker (F1 in t5, t9).
+    ' A cash receipt through "دریافت", typed as a person does (the total is the form's own sum), is
+    ' saved by Save: the header (daryaft1) gets the payer and income accounts chosen with F1 in t5
+    ' and t9, and the voucher dialog's New books it in a voucher, debit payer and credit income.
     <Fact>
-    Public Sub CashReceiptIsSaved()
+    Public Sub CashReceiptIsSavedInItsVoucher()
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
         ' The receipts system of the product, which Fensaro's sign-in hands on.
         set_narmafzar.system_daryaft = True
@@ -261,30 +262,40 @@ Public Class JobTests
             Exec("delete from kol_hasab where salmali=@y and code_g=@g and code_k=1 and code_dy='0'; delete from moein_hasab where salmali=@y and code_g=@g and code_k=1 and code_m=1 and code_dy='0'", args:={"@y", Year, "@g", g})
             Exec("insert into kol_hasab (salmali,code_g,code_k,name_k,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,1,N'درآمدها',@h,'0','0','0','0','0')", args:={"@y", Year, "@g", g, "@h", g & "01"})
             Exec("insert into moein_hasab (salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,@g,1,1,N'اجاره',@h,'0','0','0','0','0')", args:={"@y", Year, "@g", g, "@h", g & "01001"})
+            Dim saving As New List(Of String)
             Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
                                Sub(f)
-                                   For Each kv In {({"t2", set_data.date_roze}), ({"t15", "اجاره"}), ({"t17", "250000"}), ({"t13", "250000"})}
-                                       Ctl(Of Control)(f, kv(0)).Text = kv(1)
-                                   Next
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "اجاره")
                                    Ctl(Of CheckBox)(f, "ch1").Checked = True
+                                   TypeIn(f, "t13", "250000")
                                    Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
                                    Picking(f, "t5", "301001")
                                    Picking(f, "t9", g & "01001")
-                                   Click(Item(f, "SaveToolStripButton"))
+                                   saving = Working(New Action(Sub() Click(Item(f, "SaveToolStripButton"))), "Form_sabt_sanad_d",
+                                                    Sub(v) Click(Item(v, "NewToolStripButton")))
                                End Sub)
-            Dim row = Query("select mablag_nagd,code_g_daryaftkonande,code_g_daramad,sharh from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+            seen.AddRange(saving)
+            Dim row = Query("select mablag_nagd,code_g_daryaftkonande,code_g_daramad,sharh,sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
             Assert.True(row.Rows.Count = 1, String.Join(" / ", seen))
-            Assert.Equal({"250000", "3", CStr(g), "اجاره"}, row.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            Assert.Equal({"250000", "3", CStr(g), "اجاره"}, row.Rows(0).ItemArray.Take(4).Select(Function(v) v.ToString().Trim()).ToArray())
+            Dim lines = Query("select code_g, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", Year, "@s", Val(row.Rows(0)("sanad").ToString())})
+            Assert.True(Val(row.Rows(0)("sanad").ToString()) > 0, String.Join(" / ", seen))
+            Assert.Equal({"3:250000:0", g & ":0:250000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & ":" & CDec(r(1)).ToString("0") & ":" & CDec(r(2)).ToString("0")).ToArray())
         Finally
             set_narmafzar.system_daryaft = False
             Leave(main)
         End Try
     End Sub
 
-    ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
-    Private Sub Picking(f As Form, box As String, code_h As String)
+    ' F1 in the box opens the account picker; the account's row is clicked and chosen there (after
+    ' ticking "همه حسابها" when all is set).
+    Private Sub Picking(f As Form, box As String, code_h As String, Optional all As Boolean = False)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
-                Sub(p) AccountingWindow.Picking(p, code_h))
+                Sub(p)
+                    If all Then Ctl(Of CheckBox)(p, "ch1").Checked = True
+                    AccountingWindow.Picking(p, code_h)
+                End Sub)
     End Sub
 
     ' --- books and reports ---
