@@ -94,4 +94,12 @@ Partial Public Class Form_DaramadTax
             Case Keys.F8 : b_sabt()
         End Select
     End Sub
+
+    ''' <summary>
+    ''' A sheet number shown in TextBox1 (the new sheet insert numbers, or one typed) brings its lines
+    ''' into the grid, as Form_soratvazyat's number box does.
+    ''' </summary>
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        db_show()
+    End Sub
 End Class

@@ -1,4 +1,5 @@
 Option Compare Text
+Imports System.Data.SqlClient
 
 ' Handlers of Form_sorataglam2 that nothing joined, written after the same controls of its sibling
 ' Form_soratvazyat and after this form's own key order (TextBox2, TIdBank, TextBoxX4, ComboBox19).
@@ -33,5 +34,63 @@ Partial Public Class Form_sorataglam2
             Form_zamayemS1.ShowDialog()
             Form_zamayemS1.Dispose()
         End If
+    End Sub
+
+    ' A sheet number shown in TextBox1 (the new sheet insert numbers, or one typed) brings the sheet
+    ' into the form, as Form_soratvazyat's number box does.
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        db_show()
+    End Sub
+
+    ' An edited line, as its twin Form_DaramadTax keeps its own (Form_daramadTax.3.vb): a typed
+    ' account code (column 2) takes its account; the quantity and unit price give the line's amount,
+    ' net and payable; the line is saved (sabt2) and the header with it (sabt1).
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        If Val(t4.Text) > 0 Then Exit Sub
+        If e.ColumnIndex = 2 Then LineAccount()
+        LineAmounts()
+        sabt2()
+        sabt1()
+    End Sub
+
+    ''' <summary>
+    ''' The account whose code was typed in column 2 of the current line (hasab_kol, as its twin
+    ''' Form_DaramadTax.test_code_hasab reads it) fills columns 14..18; an unknown code is cleared
+    ''' with the message that it does not exist.
+    ''' </summary>
+    Private Sub LineAccount()
+        Dim row As DataGridViewRow = DataGridView1.CurrentRow
+        Dim cmd As New SqlCommand("select code_g,code_k,code_m,code_t,code_t2 from hasab_kol where " & ShartCodeHesab & " salmali=@salmali and code_h=@code_h and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
+        cmd.Parameters.AddWithValue("@code_h", Trim(row.Cells(2).Value & ""))
+        cmd.Parameters.AddWithValue("@code_a", code_a & "")
+        cmd.Parameters.AddWithValue("@code_sh", code_sh & "")
+        cmd.Parameters.AddWithValue("@code_b", code_b & "")
+        cmd.Parameters.AddWithValue("@code_da", code_da & "")
+        cmd.Parameters.AddWithValue("@code_dy", code_dy & "")
+        Dim dt As New DataTable
+        Call New SqlDataAdapter(cmd).Fill(dt)
+        If dt.Rows.Count < 1 Then
+            row.Cells(2).Value = ""
+            Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+        For c As Integer = 0 To 4
+            row.Cells(14 + c).Value = Val(dt.Rows(0)(c).ToString)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The current line's amount (quantity x unit price), net (less discount) and payable (net plus
+    ''' value added); an empty quantity or price counts as 0, as sabt2 needs numbers there.
+    ''' </summary>
+    Private Sub LineAmounts()
+        Dim row As DataGridViewRow = DataGridView1.CurrentRow
+        Dim num = Function(i As Integer) CDec(Val(Replace(row.Cells(i).Value & "", ",", "")))
+        row.Cells(7).Value = num(7)
+        row.Cells(8).Value = num(8)
+        row.Cells(9).Value = Math.Round(num(7) * num(8))
+        row.Cells(11).Value = num(9) - num(10)
+        row.Cells(13).Value = num(11) + num(12)
     End Sub
 End Class
