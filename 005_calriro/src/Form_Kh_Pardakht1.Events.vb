@@ -184,14 +184,15 @@ Partial Public Class Form_Kh_Pardakht1
     End Sub
 
     ''' <summary>
-    ''' F1 in the payer box (t5, "انتخاب با F1") opens the account picker, which fills t5/t6 and
-    ''' the payer codes and saves the header (Form_entakhab_hasab_asli, noe 1).
+    ''' F1 in the payer box (t5, "انتخاب با F1") or the recipient box (t9) opens the account picker,
+    ''' which fills t5/t6 and the payer codes (noe 1) or t9/t10 and the recipient codes (noe 3) and
+    ''' saves the header (Form_entakhab_hasab_asli), as Form_Kh_Daryaft2's payer and income boxes do.
     ''' </summary>
-    Private Sub t5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyUp
+    Private Sub t5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t5.KeyUp, t9.KeyUp
         If e.KeyCode <> Keys.F1 Then Exit Sub
-        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Or t5.Enabled = False Then Exit Sub
+        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Or CType(sender, Control).Enabled = False Then Exit Sub
         Form_sanad_ha1a.s3 = ""
-        Form_entakhab_hasab_asli.noe = 1
+        Form_entakhab_hasab_asli.noe = If(sender Is t5, 1, 3)
         Form_entakhab_hasab_asli.ShowDialog()
         Form_entakhab_hasab_asli.noe = 0
     End Sub

@@ -796,6 +796,23 @@ Partial Public Class Form_entakhab_hasab_asli
 
                         Exit Sub
                     End If
+                    If noe = 3 Then
+                        Form_Kh_Pardakht1.code_g_daramad = Trim(DataGridView1.CurrentRow.Cells(6).Value.ToString)
+                        Form_Kh_Pardakht1.code_k_daramad = Trim(DataGridView1.CurrentRow.Cells(7).Value.ToString)
+                        Form_Kh_Pardakht1.code_m_daramad = Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                        Form_Kh_Pardakht1.code_t_daramad = Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString)
+                        Form_Kh_Pardakht1.code_t2_daramad = Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString)
+                        Form_Kh_Pardakht1.t9.Text = ""
+                        Form_Kh_Pardakht1.t9.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                        Form_Kh_Pardakht1.t10.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+                        Form_Kh_Pardakht1.t11.Text = ""
+                        Form_Kh_Pardakht1.t12.Text = ""
+                        Form_Kh_Pardakht1.code_gv_daramad = 0
+                        Form_Kh_Pardakht1.code_zv_daramad = 0
+                        Form_Kh_Pardakht1.sabt1()
+                        Close()
+                        Exit Sub
+                    End If
 
 
                 End If
