@@ -288,14 +288,10 @@ Public Class JobTests
         End Try
     End Sub
 
-    ' F1 in the box opens the account picker; the account's row is clicked and chosen there (after
-    ' ticking "همه حسابها" when all is set).
-    Private Sub Picking(f As Form, box As String, code_h As String, Optional all As Boolean = False)
+    ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
+    Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
-                Sub(p)
-                    If all Then Ctl(Of CheckBox)(p, "ch1").Checked = True
-                    AccountingWindow.Picking(p, code_h)
-                End Sub)
+                Sub(p) AccountingWindow.Picking(p, code_h))
     End Sub
 
     ' --- books and reports ---
