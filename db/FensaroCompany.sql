@@ -2248,6 +2248,31 @@ CREATE TABLE [dbo].[p_av_vam_fardi] (
 )
 GO
 
+-- Individual loans (D_Frm_Av_Vam_Fardi: its insert and update, the voucher number M_Frm_As_Asnad_Riz_Sabt
+-- writes in sanad) and their instalments, one row a month (its schedule; the salary calculation deducts
+-- mablage_gest of the month).
+CREATE TABLE [dbo].[p_av_vam_fardiA] (
+    [shomare] int NULL, [tarikh] nvarchar(10) NULL, [name_vam] nvarchar(150) NULL, [code_p] nvarchar(20) NULL,
+    [code_g] int NULL, [code_k] int NULL, [code_m] int NULL, [code_t] int NULL, [code_t2] int NULL,
+    [gv1] int NULL, [zv1] int NULL, [m11] int NULL, [m21] int NULL, [m31] int NULL,
+    [mablage_vam] numeric(18, 0) NULL, [mablage_gest] numeric(18, 0) NULL, [tedad_gest] int NULL,
+    [sale_geste] int NULL, [mah_geste] int NULL, [geyre_faal] bit NULL DEFAULT ((0)), [Sabt] bit NULL, [flag] bit NULL,
+    [code_g2] int NULL, [code_k2] int NULL, [code_m2] int NULL, [code_t12] int NULL, [code_t22] int NULL,
+    [gv21] int NULL, [zv22] int NULL, [m12] int NULL, [m22] int NULL, [m32] int NULL, [Noe] int NULL,
+    [code_a] char(10) NULL, [code_sh] char(10) NULL, [code_b] char(10) NULL, [code_da] char(10) NULL, [code_dy] nvarchar(50) NULL,
+    [shomarechek] nvarchar(50) NULL, [datechek] nvarchar(10) NULL, [darvach] nvarchar(200) NULL, [sanad] nvarchar(50) NULL
+)
+GO
+
+CREATE TABLE [dbo].[p_av_vam_fardiATakhsis] (
+    [shomare] int NULL,
+    [code_a] char(10) NULL, [code_sh] char(10) NULL, [code_b] char(10) NULL, [code_da] char(10) NULL, [code_dy] nvarchar(50) NULL,
+    [sale_geste] int NULL, [mah_geste] int NULL,
+    [mablage_vam] numeric(18, 0) NULL, [mablage_gest] numeric(18, 0) NULL, [mablage_mande] numeric(18, 0) NULL,
+    [Vazeyat] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [dbo].[p_av_vam_fardi_kasr] (
     [flag] bit NULL,
     [shomare_vam] nvarchar(50) NULL,
@@ -6186,7 +6211,8 @@ GO
 -- Pay results of month @sal/@mah for the village @code_da/@code_dy (payroll lists G_Frm_M_List*:
 -- olaviat, code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe and the
 -- organisation codes), as the view p_M_Mohasebe_HoGOgShowKoli gives them (arrears under the month
--- that paid them, sal_moaser/mah_moaser). @code_estakhdam is the
+-- that paid them, sal_moaser/mah_moaser: what the month they make up pays under the new decree, the
+-- calculation's p_M_Mohasebe_Moavage row, less what that month paid). @code_estakhdam is the
 -- employment type (te1 of the payroll reports, t1 of M_Frm_As_Asnad_Riz); 0 in it, in @sal or in
 -- @mah takes every type, year or month (G_Frm_M_gozaresh_Hogog_M1 passes month 0 for the whole year,
 -- M_Frm_As_Pardakht_Hogog_Per1A 0, 0, 0 for every period).
@@ -6198,7 +6224,9 @@ FROM dbo.p_M_Mohasebe_Hogog AS h
 WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND (@sal = 0 OR h.sal_jari = @sal) AND (@mah = 0 OR h.mah_jari = @mah)
   AND h.name_amalkar <> N'معوقه' AND (@code_estakhdam = 0 OR h.code_estakhdam = @code_estakhdam)
 UNION ALL
-SELECT m.olaviat, m.code_estakhdam, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar, m.magdar, m.noe_amalkar,
+SELECT m.olaviat, m.code_estakhdam, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar,
+       m.magdar - ISNULL((SELECT SUM(p.magdar) FROM dbo.p_M_Mohasebe_Hogog AS p WHERE p.code_p = m.code_p AND p.sal_jari = m.sal_jari AND p.mah_jari = m.mah_jari
+         AND p.name_amalkar = m.name_amalkar AND p.noe_amalkar = m.noe_amalkar AND p.code_a = m.code_a AND p.code_sh = m.code_sh AND p.code_b = m.code_b AND p.code_da = m.code_da AND p.code_dy = m.code_dy), 0) AS magdar, m.noe_amalkar,
        '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
 FROM dbo.p_M_Mohasebe_Moavage AS m
 WHERE m.code_da = @code_da AND m.code_dy = @code_dy AND (@sal = 0 OR m.sal_moaser = @sal) AND (@mah = 0 OR m.mah_moaser = @mah)
@@ -6207,13 +6235,15 @@ GO
 
 -- Arrears (moavage) paid in month @sal/@mah (sal_moaser/mah_moaser: the run that computed them, as
 -- F_Frm_Ev_Etelaate_Mahane2 and G_Frm_M_gozaresh_Hogog_M0A read them; sal_jari/mah_jari is the month
--- they make up) for the village @code_da/@code_dy and employment type @code_estakhdam
+-- they make up; magdar: what that month pays under the new decree less what it paid) for the village
+-- @code_da/@code_dy and employment type @code_estakhdam
 -- (G_Frm_M_ListBime2, G_Frm_M_gozaresh_Hogog_M0A); 0 takes every type, year or month, and village
 -- '0' every village (M_Frm_As_Pardakht_Hogog1A, Frm_MogayesePhishVaSanad match on code_p).
 CREATE FUNCTION [dbo].[p_M_Mohasebe_Moavage_ShowFu] (@code_da char(10), @code_dy nvarchar(50), @code_estakhdam int, @sal int, @mah int)
 RETURNS table AS RETURN (
 SELECT m.olaviat, m.code_estakhdam, m.sal_jari, m.mah_jari, m.sal_moaser, m.mah_moaser, m.code_p, m.name_amalkar,
-       m.magdar, m.noe_amalkar, '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+       m.magdar - ISNULL((SELECT SUM(p.magdar) FROM dbo.p_M_Mohasebe_Hogog AS p WHERE p.code_p = m.code_p AND p.sal_jari = m.sal_jari AND p.mah_jari = m.mah_jari
+         AND p.name_amalkar = m.name_amalkar AND p.noe_amalkar = m.noe_amalkar AND p.code_a = m.code_a AND p.code_sh = m.code_sh AND p.code_b = m.code_b AND p.code_da = m.code_da AND p.code_dy = m.code_dy), 0) AS magdar, m.noe_amalkar, '2' AS Noe, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
 FROM dbo.p_M_Mohasebe_Moavage AS m
 WHERE (@code_da = '0' OR m.code_da = @code_da) AND (@code_dy = N'0' OR m.code_dy = @code_dy)
   AND (@sal = 0 OR m.sal_moaser = @sal) AND (@mah = 0 OR m.mah_moaser = @mah)
@@ -6663,11 +6693,13 @@ SELECT b.*,
 FROM dbo.[p_As_Pardakht_alalhasab] AS b
 GO
 
+-- The account of each item, one row per fiscal year (salmali) whose chart holds it; an item with no
+-- such account shows once, with salmali NULL (the windows list salmali = the year or NULL).
 CREATE VIEW [dbo].[p_av_moarefi_eydi_show] AS
-SELECT b.*,
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS nvarchar(200)) AS [name_h]
+SELECT b.*, h.code_h, h.name_m AS [name_h], h.salmali
 FROM dbo.[p_av_moarefi_Eydi] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[p_av_moarefi_mazaya_show] AS
@@ -6692,21 +6724,31 @@ FROM dbo.[p_av_moarefi_Sanavat] AS b
 GO
 
 CREATE VIEW [dbo].[p_av_moarefi_vam_show] AS
-SELECT b.*,
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS nvarchar(200)) AS [name_h]
+SELECT b.*, h.code_h, h.name_m AS [name_h], h.salmali
 FROM dbo.[p_av_moarefi_vam] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = 0
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
+-- Each instalment with its loan's person, name and whole amount (mablage_vamA): the salary calculation's
+-- loan deduction of the month (G_Frm_M_gozaresh_Hogog_M0A).
+CREATE VIEW [dbo].[p_av_vam_fardiATakhsisShow] AS
+SELECT t.*, a.code_p, a.name_vam, a.mablage_vam AS [mablage_vamA], a.geyre_faal
+FROM dbo.p_av_vam_fardiATakhsis AS t
+     INNER JOIN dbo.p_av_vam_fardiA AS a ON a.shomare = t.shomare AND a.code_a = t.code_a AND a.code_sh = t.code_sh AND a.code_b = t.code_b AND a.code_da = t.code_da AND a.code_dy = t.code_dy
+GO
+
+-- A bank account with its account in the chart (one row per fiscal year that holds it), its bank
+-- (p_sazeman) and the bank's branch (p_shobe, by the bank's code_shobe).
 CREATE VIEW [dbo].[p_bank_show] AS
-SELECT b.*,
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS nvarchar(200)) AS [name_h],
+SELECT b.*, h.code_h, h.name_m AS [name_h],
        (SELECT TOP (1) x.[name_sazeman] FROM dbo.[p_sazeman] AS x WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_sazeman],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe],
-       CAST(NULL AS int) AS [salmali],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
+       h.salmali,
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_bank] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[p_ep_adres_show] AS
@@ -6795,8 +6837,11 @@ FROM dbo.[p_Ev_Ahkam_Sayer] AS b
 GO
 
 CREATE VIEW [dbo].[p_eydi_estekhdam_show] AS
-SELECT b.*
+SELECT b.*, h.code_h, h.name_m AS [name_h], h.salmali,
+       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE x.[code_estekhdam] = b.[code_estekhdam] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [noe_estekhdam]
 FROM dbo.[p_Eydi_estekhdam_hesab] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[p_jadvale_maliati_show] AS
@@ -6835,30 +6880,41 @@ SELECT b.*,
 FROM dbo.[p_kosorat_estekhdam_hesab] AS b
 GO
 
+-- The mission voucher's lines (M_Frm_As_Asnad_Riz.db_showmamoriyat sums them per account): each
+-- mission decree (p_M_Mamoriyat, its person's council) debits its travel cost and its allowances with and
+-- without a stay to the accounts of those earnings for its employment type (p_mazaya_estekhdam_hesab, names
+-- as set_data's defaults give them), and credits their sum to the person's payable account (p_ep_hasab).
 CREATE VIEW [dbo].[p_M_MamoriyatSandHogog] AS
-SELECT b.*,
-       CAST(NULL AS char(10)) AS [code_a],
-       CAST(NULL AS char(10)) AS [code_b],
-       CAST(NULL AS char(10)) AS [code_da],
-       CAST(NULL AS nvarchar(50)) AS [code_dy],
-       CAST(NULL AS nvarchar(50)) AS [code_estekhdam],
-       CAST(NULL AS int) AS [code_g],
-       CAST(NULL AS nvarchar(50)) AS [code_hv],
-       CAST(NULL AS int) AS [code_k],
-       CAST(NULL AS int) AS [code_m],
-       CAST(NULL AS int) AS [code_m1],
-       CAST(NULL AS int) AS [code_m2],
-       CAST(NULL AS int) AS [code_m3],
-       CAST(NULL AS char(10)) AS [code_sh],
-       CAST(NULL AS int) AS [code_t],
-       CAST(NULL AS int) AS [code_t2],
-       CAST(NULL AS nvarchar(50)) AS [code_v1],
-       CAST(NULL AS nvarchar(50)) AS [code_v2],
-       CAST(NULL AS nvarchar(50)) AS [MabBad],
-       CAST(NULL AS nvarchar(50)) AS [MabBas],
-       CAST(NULL AS nvarchar(200)) AS [name_hv],
-       CAST(NULL AS smallint) AS [noe]
-FROM dbo.[p_M_Mamoriyat] AS b
+SELECT m.*, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy, CAST(m.code_estakhdam AS nvarchar(50)) AS [code_estekhdam],
+       e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       m.HazineSafar AS [MabBad], CAST(0 AS numeric(18, 0)) AS [MabBas], CAST(1 AS smallint) AS [noe], N'' AS [code_hv], N'' AS [name_hv]
+FROM dbo.p_M_Mamoriyat AS m
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = m.code_p
+     INNER JOIN dbo.p_mazaya_estekhdam_hesab AS e ON e.name_mazaya = N'هزینه سفر' AND e.code_estekhdam = m.code_estakhdam AND e.code_a = p.code_a AND e.code_sh = p.code_sh AND e.code_b = p.code_b AND e.code_da = p.code_da AND e.code_dy = p.code_dy
+WHERE m.HazineSafar > 0
+UNION ALL
+SELECT m.*, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy, CAST(m.code_estakhdam AS nvarchar(50)) AS [code_estekhdam],
+       e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       m.MabBaBeytote AS [MabBad], CAST(0 AS numeric(18, 0)) AS [MabBas], CAST(1 AS smallint) AS [noe], N'' AS [code_hv], N'' AS [name_hv]
+FROM dbo.p_M_Mamoriyat AS m
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = m.code_p
+     INNER JOIN dbo.p_mazaya_estekhdam_hesab AS e ON e.name_mazaya = N'حق ماموریت بیشتر از 50 کیلومتر' AND e.code_estekhdam = m.code_estakhdam AND e.code_a = p.code_a AND e.code_sh = p.code_sh AND e.code_b = p.code_b AND e.code_da = p.code_da AND e.code_dy = p.code_dy
+WHERE m.MabBaBeytote > 0
+UNION ALL
+SELECT m.*, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy, CAST(m.code_estakhdam AS nvarchar(50)) AS [code_estekhdam],
+       e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, e.code_m1, e.code_m2, e.code_m3,
+       m.MabBedonBeytote AS [MabBad], CAST(0 AS numeric(18, 0)) AS [MabBas], CAST(1 AS smallint) AS [noe], N'' AS [code_hv], N'' AS [name_hv]
+FROM dbo.p_M_Mamoriyat AS m
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = m.code_p
+     INNER JOIN dbo.p_mazaya_estekhdam_hesab AS e ON e.name_mazaya = N'حق ماموریت کمتر از 50 کیلومتر' AND e.code_estekhdam = m.code_estakhdam AND e.code_a = p.code_a AND e.code_sh = p.code_sh AND e.code_b = p.code_b AND e.code_da = p.code_da AND e.code_dy = p.code_dy
+WHERE m.MabBedonBeytote > 0
+UNION ALL
+SELECT m.*, p.code_a, p.code_sh, p.code_b, p.code_da, p.code_dy, CAST(m.code_estakhdam AS nvarchar(50)),
+       h.code_ghp, h.code_khp, h.code_mhp, h.code_thp, h.code_t2hp, CAST(h.code_V1hp AS nvarchar(50)), CAST(h.code_V2hp AS nvarchar(50)), 0, 0, 0,
+       CAST(0 AS numeric(18, 0)), ISNULL(m.HazineSafar, 0) + ISNULL(m.MabBaBeytote, 0) + ISNULL(m.MabBedonBeytote, 0), CAST(2 AS smallint), N'', N''
+FROM dbo.p_M_Mamoriyat AS m
+     INNER JOIN dbo.p_etlate_persnel AS p ON p.code_p = m.code_p
+     INNER JOIN dbo.p_ep_hasab AS h ON h.code_p = m.code_p AND h.code_a = p.code_a AND h.code_sh = p.code_sh AND h.code_b = p.code_b AND h.code_da = p.code_da AND h.code_dy = p.code_dy
 GO
 
 CREATE VIEW [dbo].[p_M_Mohasebe_Moavage_sanad_hoGOg] AS
@@ -6900,8 +6956,8 @@ GO
 
 CREATE VIEW [dbo].[p_shahr_show] AS
 SELECT b.*,
-       (SELECT TOP (1) x.[name_keshvar] FROM dbo.[p_keshvar] AS x WHERE x.[code_keshvar] = b.[code_keshvar] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_keshvar],
-       (SELECT TOP (1) x.[name_ostan] FROM dbo.[p_ostan] AS x WHERE x.[code_ostan] = b.[code_ostan] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_ostan]
+       (SELECT TOP (1) x.[name_keshvar] FROM dbo.[p_keshvar] AS x WHERE x.[code_keshvar] = b.[code_keshvar]) AS [name_keshvar],
+       (SELECT TOP (1) x.[name_ostan] FROM dbo.[p_ostan] AS x WHERE x.[code_keshvar] = b.[code_keshvar] AND x.[code_ostan] = b.[code_ostan]) AS [name_ostan]
 FROM dbo.[p_shahr] AS b
 GO
 
