@@ -549,7 +549,27 @@ Public Class G_Frm_M_Mohasebe_moavage
         dg1_show()
     End Sub
 
+    ''' <summary>
+    ''' Shows in the right list the arrears of the month chosen (year t1, month c1) for employment
+    ''' type te1, item by item for each person: what the month pays under the new decree less what
+    ''' it paid (p_M_Mohasebe_Moavage_ShowFu). Column 0 stays code_p, as the remove buttons read it.
+    ''' </summary>
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+        Dim cmd As New SqlClient.SqlCommand("select m.code_p as N'کد پرسنل', p.name_p + N' ' + p.family_p as N'نام و نام خانوادگی', m.name_amalkar as N'عامل', m.magdar as N'معوقه' " & _
+            " from p_M_Mohasebe_Moavage_ShowFu(@code_da, @code_dy, @code_estakhdam, 0, 0) as m left outer join p_etlate_persnel as p on p.code_p = m.code_p and p.code_a = m.code_a and p.code_sh = m.code_sh and p.code_b = m.code_b and p.code_da = m.code_da and p.code_dy = m.code_dy " & _
+            " where m.sal_jari = @sal and m.mah_jari = @mah and m.magdar <> 0 and m.code_a = @code_a and m.code_sh = @code_sh and m.code_b = @code_b order by m.code_p, m.olaviat", ClsFunction.setcon())
+        For Each pair As Object() In {New Object() {"@code_da", set_data.code_da}, New Object() {"@code_dy", set_data.code_dy}, New Object() {"@code_estakhdam", Val(te1.Text)}, _
+                                      New Object() {"@sal", Val(t1.Text)}, New Object() {"@mah", c1.SelectedIndex + 1}, New Object() {"@code_a", set_data.code_a}, New Object() {"@code_sh", set_data.code_sh}, New Object() {"@code_b", set_data.code_b}}
+            cmd.Parameters.AddWithValue(CStr(pair(0)), pair(1))
+        Next
+        Dim dt As New DataTable
+        Dim da As New SqlClient.SqlDataAdapter(cmd)
+        da.Fill(dt)
+        DataGridView2.DataSource = Nothing
+        DataGridView2.Columns.Clear()
+        DataGridView2.AutoGenerateColumns = True
+        DataGridView2.DataSource = dt
+        t5.Text = dt.Rows.Count
     End Sub
 
     Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown

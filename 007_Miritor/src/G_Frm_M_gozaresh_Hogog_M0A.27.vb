@@ -121,7 +121,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 Dim date_Ejra_year_p As Integer = Val(dt_HM.Rows(0)("date_ejra").ToString.Substring(0, 4))
 
                 Dim date_loan_mon_p As Integer = Val(dt_HM.Rows(0)("date_ejra").ToString.Substring(5, 2))
-                Hokm = dt_HM.Rows(1)("sh_hokm").ToString
+                Hokm = dt_HM.Rows(Math.Min(1, dt_HM.Rows.Count - 1))("sh_hokm").ToString
                 Dim NoKar As String = dt_HM.Rows(0)("sh_hokm").ToString
                 Dim date_ejra As String = dt_HM.Rows(0)("date_ejra").ToString
                 Dim date_roz As String = sal.ToString & "/" & set_mah(Val(mah)) & "/01"
