@@ -94,16 +94,45 @@ Partial Public Class PayrollTests
         Assert.Equal("0", rows.Rows(0)("code_da").ToString().Trim())
     End Sub
 
+    ' "معرفی کسورات": a fixed (حکمی) deduction of its own, taken from the person's pay (no account
+    ' or organisation), with its properties for employment type code from this month (earlier months
+    ' whose pay is calculated refuse new properties).
+    Private Shared Function Deduction(ByVal name As String, ByVal type As Func(Of Integer)) As Stage()
+        Dim month As Integer = New Globalization.PersianCalendar().GetMonth(Date.Now)
+        Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکسوراتToolStripMenuItem1")),
+                Window(Of D_Frm_Av_marefi_Kosorat1)(Sub(f)
+                                                        Click(f, "NewToolStripButton")
+                                                        Field(Of Control)(f, "TextBox2").Text = name
+                                                        Field(Of ComboBox)(f, "ComboBox6").SelectedItem = "حکمی"
+                                                        Field(Of CheckBox)(f, "Ch1").Checked = True
+                                                        Click(f, "SaveToolStripButton")
+                                                    End Sub),
+                Window(Of D_Frm_Av_marefi_Kosorat1)(Sub(f)
+                                                        ' the save goes on to the نوع استخدام tab
+                                                        ClickRow(Field(Of DataGridView)(f, "DataGridView3"), 0, CStr(type()))
+                                                        Tab(f, "TabControl2", "TabItem3")
+                                                        Field(Of Control)(f, "TextBoxX1").Text = CStr(Year)
+                                                        Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = month - 1
+                                                        Field(Of Control)(f, "TextBoxX11").Text = CStr(Year)
+                                                        Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = month - 1
+                                                        If Field(Of ComboBox)(f, "ComboBox8").Enabled Then Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
+                                                        Click(f, "SaveToolStripButton")
+                                                        f.Close()
+                                                    End Sub)}
+    End Function
+
     ' Deduction decrees (حکم کسور و تعهدات): for the paid person, a new decree issued and in force
-    ' from today (a month whose pay is not yet calculated) is saved under their pay decree, and
-    ' its items window opens.
+    ' from today (a month whose pay is not yet calculated) is saved under their pay decree; in its
+    ' items window the amount typed for a deduction of their employment type is saved with it.
     <Fact>
     Public Sub DeductionDecreeIsSavedUnderThePayDecree()
         Dim paid As PaidStaff = PaidPerson()
         Dim c As New Globalization.PersianCalendar()
         Dim day As String = String.Format("{0}/{1:00}/{2:00}", c.GetYear(Date.Now), c.GetMonth(Date.Now), c.GetDayOfMonth(Date.Now))
-        Dim opened As Boolean = False
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "حکمکسوروتعهداتToolStripMenuItem")),
+        Dim name As String = "قسط " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim amount As Decimal = 1250000D
+        Payroll(Deduction(name, Function() paid.Type),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "حکمکسوروتعهداتToolStripMenuItem")),
                 Window(Of F_Frm_Ev_Hokm_Kosor)(Sub(f)
                                                    ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 1, paid.Code)
                                                    Click(f, "ButtonX1")
@@ -114,14 +143,17 @@ Partial Public Class PayrollTests
                                                                Click(f, "ToolStripButton4")
                                                            End Sub),
                 Window(Of F_Frm_Ev_Hokm_Kosor_Kosor)(Sub(f)
-                                                         opened = True
+                                                         TypeInto(Field(Of DataGridView)(f, "DataGridView1"), name, 1, CStr(amount))
+                                                         Click(f, "ToolStripButton18")
                                                          f.Close()
                                                      End Sub),
                 Window(Of F_Frm_Ev_Hokm_Kosor)(Sub(f) f.Close()))
         Dim rows As DataTable = Query("select k.shomare,k.date_ejra from p_Ev_Hokm_Kosor_moshakhasat k join p_Ev_Ahkam_Moshakhasat h on h.sh_hokm=k.sh_hokm and h.code_p=k.code_p and h.code_dy=k.code_dy where k.code_p=@p0 and k.code_dy=@p1", paid.Code, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal(day, rows.Rows(0)("date_ejra").ToString().Trim())
-        Assert.True(opened)
+        Dim items As DataTable = Query("select mablag,sabt from p_Ev_kosorat_hokm_kosor where code_p=@p0 and code_dy=@p1 and name_kosorat=@p2 and shomare=@p3", paid.Code, Scope, name, rows.Rows(0)("shomare"))
+        Assert.True(items.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(amount, CDec(items.Rows(0)("mablag")))
     End Sub
 
     ' "احکام پرسنل" (side bar): the paid person's decrees, as their decree was issued: its type,
