@@ -117,13 +117,14 @@ Partial Public Class Form_Kh_Pardakht1
             If Val(chk.ExecuteScalar().ToString) > 0 Then Exit Sub
         End If
         Dim code_d As Integer = If(Trim(t1.Text) = "", max_code(), CInt(Val(t1.Text)))
-        Dim com As New SqlCommand("insert into pardakht1(salmali, code_d, date, sharh, sanad, falag, mablag_nagd, code_a, code_sh, code_b, code_da, code_dy) values(@salmali, @code_d, @date, @sharh, @sanad, @falag, @mablag_nagd, @code_a, @code_sh, @code_b, @code_da, @code_dy)", ClsFunction.setcon())
+        Dim com As New SqlCommand("insert into pardakht1(salmali, code_d, date, sharh, sanad, falag, nagde, mablag_nagd, code_a, code_sh, code_b, code_da, code_dy) values(@salmali, @code_d, @date, @sharh, @sanad, @falag, @nagde, @mablag_nagd, @code_a, @code_sh, @code_b, @code_da, @code_dy)", ClsFunction.setcon())
         com.Parameters.AddWithValue("@salmali", set_data.id_salmali)
         com.Parameters.AddWithValue("@code_d", code_d)
         com.Parameters.AddWithValue("@date", Trim(t2.Text))
         com.Parameters.AddWithValue("@sharh", Trim(t15.Text))
         com.Parameters.AddWithValue("@sanad", "0")
         com.Parameters.AddWithValue("@falag", "1")
+        com.Parameters.AddWithValue("@nagde", Val(ch1.Checked))
         com.Parameters.AddWithValue("@mablag_nagd", Val(Replace(t13.Text, ",", "")))
         com.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
         com.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))

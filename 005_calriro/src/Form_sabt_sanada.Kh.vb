@@ -128,7 +128,9 @@ Partial Public Class Form_sabt_sanada
     End Function
 
     ''' <summary>
-    ''' Posts payment t1 of Form_Kh_Pardakht1: each of its cheques (pardakht2 of this payment and
+    ''' Posts payment t1 of Form_Kh_Pardakht1: its cash amount (pardakht1.mablag_nagd) is a debit on
+    ''' the recipient (code_*_daramad, t9) and a credit on the payer (code_*_daryaftkonande, t5), the
+    ''' receipt's cash lines reversed; each of its cheques (pardakht2 of this payment and
     ''' kind) is a debit on the cheque's account (code_*_h_a) and a credit on its counter account
     ''' (code_*_t_a, or the paying bank account when none is set), carrying the cheque number. Lines
     ''' are marked noe_atf پرداخت and sh_atf = t1, what Form_Kh_Pardakht1 deletes when the posting is
@@ -138,7 +140,10 @@ Partial Public Class Form_sabt_sanada
         Dim code_d As Integer = CInt(Val(Form_Kh_Pardakht1.t1.Text))
         Dim lines As DataTable = QueryTable("select * from pardakht2 where code_d=@code_d and noe=@noe and isnull(mablag_chek,0)>0 and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by r",
                                             "@code_d", code_d, "@noe", Form_Kh_Pardakht1.noepay)
-        If lines.Rows.Count < 1 Then
+        Dim head As DataTable = QueryTable("select * from pardakht1 where code_d=@code_d and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@code_d", code_d)
+        Dim cash As Decimal = 0
+        If head.Rows.Count > 0 AndAlso Num(head.Rows(0), "code_g_daramad") <> 0 Then cash = CDec(Val(head.Rows(0)("mablag_nagd").ToString))
+        If lines.Rows.Count < 1 And cash <= 0 Then
             Pmsgbox.ShowMessage(1, "فرم فوق خالی می باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
         End If
@@ -150,9 +155,23 @@ Partial Public Class Form_sabt_sanada
             If Not test_hasab(Num(l, "code_g_h_a"), Num(l, "code_k_h_a"), Num(l, "code_m_h_a"), Num(l, "code_t_h_a"), Num(l, "code_t2_h_a"), "") Then Return False
             If Not test_hasab(counter(l, "g"), counter(l, "k"), counter(l, "m"), counter(l, "t"), counter(l, "t2"), "") Then Return False
         Next
-        Dim head As DataTable = QueryTable("select sharh from pardakht1 where code_d=@code_d and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@code_d", code_d)
         Dim sanad, r As Integer
-        If Not OpenVoucher(Trim(Form_Kh_Pardakht1.t2.Text), IIf(head.Rows.Count > 0, Trim(head.Rows(0)(0).ToString), ""), sanad, r) Then Return False
+        If cash > 0 Then
+            Dim h As DataRow = head.Rows(0)
+            If Not test_hasab(Num(h, "code_g_daramad"), Num(h, "code_k_daramad"), Num(h, "code_m_daramad"), Num(h, "code_t_daramad"), Num(h, "code_t2_daramad"), "حساب دریافت کننده") Then Return False
+            If Not test_hasab(Num(h, "code_g_daryaftkonande"), Num(h, "code_k_daryaftkonande"), Num(h, "code_m_daryaftkonande"), Num(h, "code_t_daryaftkonande"), Num(h, "code_t2_daryaftkonande"), "حساب پرداخت کننده") Then Return False
+        End If
+        If Not OpenVoucher(Trim(Form_Kh_Pardakht1.t2.Text), IIf(head.Rows.Count > 0, Trim(head.Rows(0)("sharh").ToString), ""), sanad, r) Then Return False
+        If cash > 0 Then
+            Dim h As DataRow = head.Rows(0)
+            Dim sharh As String = "پرداخت" & Trim(Form_Kh_Pardakht1.t1.Text) & " - " & Trim(h("sharh").ToString)
+            InsertLine(sanad, r, Num(h, "code_g_daramad"), Num(h, "code_k_daramad"), Num(h, "code_m_daramad"), Num(h, "code_t_daramad"), Num(h, "code_t2_daramad"),
+                       Num(h, "code_gv_daramad"), Num(h, "code_zv_daramad"), 0, 0, 0, sharh, cash, 0, Trim(h("sh_phish").ToString), code_d, "پرداخت")
+            r += 1
+            InsertLine(sanad, r, Num(h, "code_g_daryaftkonande"), Num(h, "code_k_daryaftkonande"), Num(h, "code_m_daryaftkonande"), Num(h, "code_t_daryaftkonande"), Num(h, "code_t2_daryaftkonande"),
+                       Num(h, "code_gv_daryaftkonande"), Num(h, "code_zv_daryaftkonande"), 0, 0, 0, sharh, 0, cash, Trim(h("sh_phish").ToString), code_d, "پرداخت")
+            r += 1
+        End If
         For Each l As DataRow In lines.Rows
             Dim amount As Decimal = CDec(Val(l("mablag_chek").ToString))
             Dim sharh As String = "پرداخت" & Trim(Form_Kh_Pardakht1.t1.Text) & " - چک " & Trim(l("sh_chek").ToString)

@@ -227,21 +227,6 @@ Public Class JobTests
 
     ' --- treasury ---
 
-    ' The cash amount typed on a payment (t13) makes its header, numbered after the last one.
-    <Fact>
-    Public Sub PaymentHeaderIsMadeWhenTheCashAmountIsTyped()
-        Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Dim f As New Form_Kh_Pardakht1
-        For Each kv In {({"t2", "1403/02/01"}), ({"t15", "خرید لوازم"}), ({"t17", "400000"}), ({"t13", "400000"})}
-            Ctl(Of Control)(f, kv(0)).Text = kv(1)
-        Next
-        Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
-        Dim row = Query("select mablag_nagd,sharh from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Assert.Equal(1, row.Rows.Count)
-        Assert.Equal(400000D, CDec(row.Rows(0)("mablag_nagd")))
-        Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
-    End Sub
-
     ' A cash receipt through "دریافت", typed as a person does (the total is the form's own sum), is
     ' saved by Save: the header (daryaft1) gets the payer and income accounts chosen with F1 in t5
     ' and t9, and the voucher dialog's New books it in a voucher, debit payer and credit income.

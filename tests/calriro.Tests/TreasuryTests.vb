@@ -37,6 +37,49 @@ Public Class TreasuryTests
         End Using
     End Sub
 
+    ' A cash payment (پرداخت): cash ticked and its amount typed make the header; the payer (a bank
+    ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9; Save books
+    ' it in a new voucher, debit recipient and credit payer.
+    <Fact>
+    Public Sub CashPaymentIsSavedWithItsRecipientInItsVoucher()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                ' The year's settings row, which the fiscal-year window makes with the year.
+                If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "لوازم اداری", 8, 3, 9)
+                Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
+                    Sub(f)
+                        Try
+                            TypeIn(f, "t15", "خرید لوازم")
+                            Ctl(Of CheckBox)(f, "ch1").Checked = True
+                            TypeIn(f, "t13", "300000")
+                            Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                            Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Press(f, "SaveToolStripButton")
+                        Finally
+                            ' An unsaved payment refuses to close: it is deleted (F5) as a person leaves it.
+                            If Trim(Ctl(Of Control)(f, "t4").Text) = "" Then Press(f, "ToolStripButton1")
+                        End Try
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(p) Picking(p, "803009"),
+                    Sub(v) Press(v, "NewToolStripButton"))
+                Dim head = Query("select mablag_nagd,code_g_daryaftkonande,code_k_daryaftkonande,code_m_daryaftkonande,code_t_daryaftkonande,code_g_daramad,code_k_daramad,code_m_daramad,sharh,sanad from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(head.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal({"300000", "1", "11", "2", "1", "8", "3", "9", "خرید لوازم"}, head.Rows(0).ItemArray.Take(9).Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
+                Dim lines = Query("select code_h, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
+                Assert.Equal({"803009:300000:0", "111002001:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim() & ":" & CDec(r(1)).ToString("0") & ":" & CDec(r(2)).ToString("0")).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' The taxpayer terminal's sheet (ثبت درآمد پایانه مودیان): a new sheet with its place of receipt
     ' picked by F1 and its description is written when Enter is pressed in the description; its
     ' first line then shows, and the account code, quantity and unit price typed into it are saved.
