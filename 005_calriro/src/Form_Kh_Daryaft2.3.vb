@@ -37,7 +37,7 @@ Partial Public Class Form_Kh_Daryaft2
 
 
 
-                    cmd.CommandText = "insert into daryaft2(noe_chekA,salmali,code_d,r,shomare_parvand,code_g_h_a, code_k_h_a,  code_m_h_a, code_t_h_a, code_t2_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a ,  code_a, code_sh, code_b, code_da, code_dy" & k1 & ")values(@noe_chekA,@salmali,@code_d,@r,@shomare_parvand,@code_g_h_a,@code_k_h_a,@code_m_h_a,@code_t_h_a,@code_t2_h_a,@code_g_t_a,@code_k_t_a,@code_m_t_a,@code_t_t_a,@code_t2_t_a ,  @code_a, @code_sh, @code_b, @code_da, @code_dy" & k2 & ")"
+                    cmd.CommandText = "insert into daryaft2(noe_chekA,noe,salmali,code_d,r,shomare_parvand,code_g_h_a, code_k_h_a,  code_m_h_a, code_t_h_a, code_t2_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a ,  code_a, code_sh, code_b, code_da, code_dy" & k1 & ")values(@noe_chekA,1,@salmali,@code_d,@r,@shomare_parvand,@code_g_h_a,@code_k_h_a,@code_m_h_a,@code_t_h_a,@code_t2_h_a,@code_g_t_a,@code_k_t_a,@code_m_t_a,@code_t_t_a,@code_t2_t_a ,  @code_a, @code_sh, @code_b, @code_da, @code_dy" & k2 & ")"
                     cmd.Parameters.AddWithValue("@noe_chekA", "چک عادی")
                     cmd.Parameters.AddWithValue("@salmali", set_data.id_salmali)
                     cmd.Parameters.AddWithValue("@code_d", t1.Text)
@@ -62,7 +62,7 @@ Partial Public Class Form_Kh_Daryaft2
                         k1 = ",mablag_chek,sh_jari,saheb_chek,SharhChek"
                         k2 = ",@mablag_chek,@sh_jari,@saheb_chek,@SharhChek"
                     End If
-                    cmd.CommandText = "insert into daryaft2(noe_chekA,salmali,code_d,r,shomare_parvand,code_bank_shobe, code_g_h_a, code_k_h_a,  code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a ,  code_a, code_sh, code_b, code_da, code_dy" & k1 & ")values(@noe_chekA,@salmali,@code_d,@r,@shomare_parvand,@code_bank_shobe, @code_g_h_a, @code_k_h_a,  @code_m_h_a, @code_t_h_a, @code_t2_h_a, @code_gv_h_a, @code_zv_h_a, @code_g_t_a, @code_k_t_a, @code_m_t_a, @code_t_t_a, @code_t2_t_a, @code_gv_t_a, @code_zv_t_a ,  @code_a, @code_sh, @code_b, @code_da, @code_dy" & k2 & ")"
+                    cmd.CommandText = "insert into daryaft2(noe_chekA,noe,salmali,code_d,r,shomare_parvand,code_bank_shobe, code_g_h_a, code_k_h_a,  code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a ,  code_a, code_sh, code_b, code_da, code_dy" & k1 & ")values(@noe_chekA,1,@salmali,@code_d,@r,@shomare_parvand,@code_bank_shobe, @code_g_h_a, @code_k_h_a,  @code_m_h_a, @code_t_h_a, @code_t2_h_a, @code_gv_h_a, @code_zv_h_a, @code_g_t_a, @code_k_t_a, @code_m_t_a, @code_t_t_a, @code_t2_t_a, @code_gv_t_a, @code_zv_t_a ,  @code_a, @code_sh, @code_b, @code_da, @code_dy" & k2 & ")"
                     cmd.Parameters.AddWithValue("@noe_chekA", "چک عادی")
                     cmd.Parameters.AddWithValue("@salmali", set_data.id_salmali)
                     cmd.Parameters.AddWithValue("@code_d", t1.Text)

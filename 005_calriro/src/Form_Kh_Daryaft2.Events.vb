@@ -1,5 +1,5 @@
 Option Compare Text
-' Print-menu handler of Form_Kh_Daryaft2 that its routine printsotodeh2_1 calls for.
+' Print-menu, F1, total and cheque-grid handlers of Form_Kh_Daryaft2.
 Partial Public Class Form_Kh_Daryaft2
     Inherits System.Windows.Forms.Form
 
@@ -37,5 +37,17 @@ Partial Public Class Form_Kh_Daryaft2
         t.Text = Format(Val(Replace(t.Text, ",", "")), "###,###,###,###,###,###")
         CType(sender, DevComponents.DotNetBar.Controls.TextBoxX).SelectionStart = Len(t.Text)
         t17.Text = Val(Replace(t13.Text, ",", "")) + Val(Replace(t16.Text, ",", "")) + Val(Replace(tf.Text, ",", ""))
+    End Sub
+
+    ''' <summary>
+    ''' The cheque grid's row menu "ایجاد سطر" adds a received cheque to the receipt t1 (insert1), and
+    ''' a cheque cell typed in is saved (sabt2), as the cheque grid of its twin Form_Kh_Pardakht1 does.
+    ''' </summary>
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
+        If Trim(t1.Text) <> "" Then insert1()
+    End Sub
+
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+        sabt2()
     End Sub
 End Class

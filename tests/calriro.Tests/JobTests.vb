@@ -268,6 +268,38 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' A cheque typed into a receipt's cheque grid, its row made with the grid's "ایجاد سطر", is kept
+    ' with the receipt as a received cheque (noe 1, what the receipt's total and the registers read)
+    ' with its amount, number and date.
+    <Fact>
+    Public Sub ChequeTypedIntoAReceiptIsKept()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "اجاره")
+                                   Ctl(Of CheckBox)(f, "ch1").Checked = True
+                                   TypeIn(f, "t13", "250000")
+                                   Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                                   Click(Item(f, "ToolStripMenuItem5"))
+                                   Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, "1403/05/01"})}
+                                       g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                                       Typing(g, CStr(cell(1)))
+                                   Next
+                               End Sub)
+            Dim cheques = Query("select c.noe, c.mablag_chek, c.sh_chek, c.date_chek from daryaft2 c join daryaft1 d on d.code_d=c.code_d and d.salmali=c.salmali and d.code_dy=c.code_dy where c.salmali=@y and c.code_dy='0'", args:={"@y", Year})
+            Assert.True(cheques.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"1", "400000", "123456", "1403/05/01"}, cheques.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+        End Try
+    End Sub
+
     ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
     Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
