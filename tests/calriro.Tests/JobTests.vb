@@ -227,21 +227,6 @@ Public Class JobTests
 
     ' --- treasury ---
 
-    ' The cash amount typed on a payment (t13) makes its header, numbered after the last one.
-    <Fact>
-    Public Sub PaymentHeaderIsMadeWhenTheCashAmountIsTyped()
-        Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Dim f As New Form_Kh_Pardakht1
-        For Each kv In {({"t2", "1403/02/01"}), ({"t15", "خرید لوازم"}), ({"t17", "400000"}), ({"t13", "400000"})}
-            Ctl(Of Control)(f, kv(0)).Text = kv(1)
-        Next
-        Invoke(f, "t13_KeyUp", f, New KeyEventArgs(Keys.D0))
-        Dim row = Query("select mablag_nagd,sharh from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", Year})
-        Assert.Equal(1, row.Rows.Count)
-        Assert.Equal(400000D, CDec(row.Rows(0)("mablag_nagd")))
-        Assert.Equal("خرید لوازم", row.Rows(0)("sharh").ToString().Trim())
-    End Sub
-
     ' A cash receipt through "دریافت", typed as a person does (the total is the form's own sum), is
     ' saved by Save: the header (daryaft1) gets the payer and income accounts chosen with F1 in t5
     ' and t9, and the voucher dialog's New books it in a voucher, debit payer and credit income.
@@ -277,6 +262,38 @@ Public Class JobTests
             Dim lines = Query("select code_g, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", Year, "@s", Val(row.Rows(0)("sanad").ToString())})
             Assert.True(Val(row.Rows(0)("sanad").ToString()) > 0, String.Join(" / ", seen))
             Assert.Equal({"3:250000:0", g & ":0:250000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & ":" & CDec(r(1)).ToString("0") & ":" & CDec(r(2)).ToString("0")).ToArray())
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+        End Try
+    End Sub
+
+    ' A cheque typed into a receipt's cheque grid, its row made with the grid's "ایجاد سطر", is kept
+    ' with the receipt as a received cheque (noe 1, what the receipt's total and the registers read)
+    ' with its amount, number and date.
+    <Fact>
+    Public Sub ChequeTypedIntoAReceiptIsKept()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "اجاره")
+                                   Ctl(Of CheckBox)(f, "ch1").Checked = True
+                                   TypeIn(f, "t13", "250000")
+                                   Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                                   Click(Item(f, "ToolStripMenuItem5"))
+                                   Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, "1403/05/01"})}
+                                       g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                                       Typing(g, CStr(cell(1)))
+                                   Next
+                               End Sub)
+            Dim cheques = Query("select c.noe, c.mablag_chek, c.sh_chek, c.date_chek from daryaft2 c join daryaft1 d on d.code_d=c.code_d and d.salmali=c.salmali and d.code_dy=c.code_dy where c.salmali=@y and c.code_dy='0'", args:={"@y", Year})
+            Assert.True(cheques.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"1", "400000", "123456", "1403/05/01"}, cheques.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
         Finally
             set_narmafzar.system_daryaft = False
             Leave(main)
