@@ -72,8 +72,8 @@ Public Class TreasuryTests
                 Dim head = Query("select mablag_nagd,code_g_daryaftkonande,code_k_daryaftkonande,code_m_daryaftkonande,code_t_daryaftkonande,code_g_daramad,code_k_daramad,code_m_daramad,sharh,sanad from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(head.Rows.Count = 1, String.Join(" / ", seen))
                 Assert.Equal({"300000", "1", "11", "2", "1", "8", "3", "9", "خرید لوازم"}, head.Rows(0).ItemArray.Take(9).Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
-                Dim lines = Query("select code_h, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
-                Assert.Equal({"803009:300000:0", "111002001:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim() & ":" & CDec(r(1)).ToString("0") & ":" & CDec(r(2)).ToString("0")).ToArray())
+                Dim lines = Query("select mab_bad, mab_bas, code_g, code_k, code_m, code_t from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
+                Assert.Equal({"8-3-9-0:300000:0", "1-11-2-1:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Skip(2).Select(Function(c) Val(c.ToString()))) & ":" & CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")).ToArray())
             End Using
         Finally
             set_narmafzar.system_daryaft = False
