@@ -9,8 +9,9 @@ Imports Miritor
 ' ButtonX4_Click, the village-council edition), the council the user then picks in the payroll's
 ' council picker (set_data.Lode), and a driver that works the payroll's windows as a person does.
 Partial Public Class PayrollTests
-    ' The council (dehyari) every test works in, registered once per run.
-    Const Scope As String = "t-miritor"
+    ' The council (dehyari) every test works in, registered once per run; a code of digits, as the
+    ' country's coding gives it (the calculation's SQL compares code_dy with a number).
+    Const Scope As String = "9901"
     Const CouncilName As String = "دهیاری آزمون"
 
     ' Today's Shamsi year: the payroll window takes the fiscal year that starts in it.
