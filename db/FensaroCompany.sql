@@ -1967,7 +1967,7 @@ CREATE TABLE [dbo].[p_av_moarefi_kosorat] (
     [code_dy] nvarchar(50) NULL,
     [code_v1] nvarchar(50) NULL,
     [code_v2] nvarchar(50) NULL,
-    [Vam] nvarchar(50) NULL,
+    [Vam] nvarchar(50) NULL DEFAULT ((0)),
     [AzHesabShaks] bit NULL DEFAULT ((0)),
     [code_m1] int NULL DEFAULT ((0)),
     [code_m2] int NULL DEFAULT ((0)),
