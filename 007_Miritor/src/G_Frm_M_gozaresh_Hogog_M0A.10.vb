@@ -295,7 +295,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         ' to it must follow this select order.
         dt = objDbfunctions.FunQry("select code_estakhdam,sal_jari, mah_jari,code_p,olaviat,noe_amalkar,name_amalkar,magdar,noe,id ,  code_a, code_sh, code_b, code_da, code_dy from p_M_Mohasebe_Hogog where code_estakhdam=-1000", ClsFunction.DataType.DataTable)
         dt_mo = New DataTable
-        dt_mo = objDbfunctions.FunQry("select  sal_moaser, mah_moaser, sal_jari, mah_jari, code_p, noe_amalkar, name_amalkar, Formol, Mohasebe, code_a, code_sh, code_b, code_da, code_dy, moavage from p_M_Mohasebe_Hogog_Mohasebe where code_dy=-1000", ClsFunction.DataType.DataTable)
+        dt_mo = objDbfunctions.FunQry("select  sal_moaser, mah_moaser, sal_jari, mah_jari, code_p, noe_amalkar, name_amalkar, Formol, Mohasebe, code_a, code_sh, code_b, code_da, code_dy, moavage from p_M_Mohasebe_Hogog_Mohasebe where code_dy='-1000'", ClsFunction.DataType.DataTable)
 
         For i = 1 To DataGridView1.Rows.Count - 1
             For j = 2 To DataGridView1.Columns.Count - 1
