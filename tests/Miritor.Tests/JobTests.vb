@@ -194,26 +194,57 @@ Partial Public Class PayrollTests
         Assert.StartsWith("vam", rows.Rows(0)("parameter").ToString())
     End Sub
 
+    ' "سند حقوق": the Farvardin voucher of a person paid below the tax threshold, once their payable
+    ' account is chosen ("اطلاعات پرسنل", حساب), is loaded (بارگذاری) and issued as a new voucher:
+    ' it debits the wages with the pay and credits the person's account with it, and "اسناد صادر
+    ' شده" lists it as the month's payroll voucher.
     <Fact>
     Public Sub IssuedPayrollVouchersAreListed()
-        SignIn()
-        Miritor.set_data.id_salmali = 9701
-        Dim code_s As Integer = New Random().Next(1000, 9000)
-        Query("delete from sanad1 where salmali=@p0 and code_dy=@p1; delete from sanad2 where salmali=@p0 and code_dy=@p1; delete from kol_hasab where salmali=@p0 and code_dy=@p1; delete from moein_hasab where salmali=@p0 and code_dy=@p1; delete from p_sal_mali where code=@p0 and code_dy=@p1", 9701, Scope)
-        Query("insert into p_sal_mali(code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'1402','1402/01/01','1402/12/29','0','0','0','0',@p1)", 9701, Scope)
-        Query("insert into kol_hasab(salmali,code_g,code_k,code_h,name_k,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,'11',N'حقوق','0','0','0','0',@p1)", 9701, Scope)
-        Query("insert into moein_hasab(salmali,code_g,code_k,code_m,code_h,name_m,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,1,'111',N'حقوق پرسنل','0','0','0','0',@p1)", 9701, Scope)
-        Query("insert into sanad1(salmali,code_s,date_s,sharh,code_a,code_sh,code_b,code_da,code_dy) values(@p0,@p2,'1402/05/31',N'سند حقوق مرداد','0','0','0','0',@p1)", 9701, Scope, code_s)
-        Query("insert into sanad2(salmali,code_s,r,noe_atf,code_g,code_k,code_m,code_t,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values(@p0,@p2,1,'shr_1402_05_1',1,1,1,0,1000,0,'0','0','0','0',@p1)", 9701, Scope, code_s)
-        Dim f As New M_Frm_As_Asnad
-        f.Show()
-        Application.DoEvents()
-        Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
-        Dim found = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(1).Value) = CStr(code_s)).ToList()
-        f.Close()
-        Assert.Single(found)
-        Assert.Equal("1402/05/31", CStr(found(0).Cells(0).Value))
-        Assert.Equal(DateFunction.set_name_mah(5), CStr(found(0).Cells(4).Value))
+        Dim paid As PaidStaff = PaidAt(20000000D)
+        Dim listed As New List(Of String)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
+                                                      Field(Of Control)(f, "TextBox1").Text = paid.Code
+                                                      Click(f, "ButtonX13")
+                                                  End Sub),
+                Window(Of C_Frm_Ep_hesab)(Sub(f) Press(f, "t1", Keys.F1)),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker)
+                                                                  ' "همه حسابها": the picker shows the personnel costs alone until it is ticked.
+                                                                  Dim all As CheckBox = Field(Of CheckBox)(picker, "CheckBox22")
+                                                                  all.Checked = True
+                                                                  Invoke(picker, "CheckBox22_Click", all, EventArgs.Empty)
+                                                                  Pick(picker, "301001")
+                                                              End Sub),
+                Window(Of C_Frm_Ep_hesab)(Sub(f)
+                                              Click(f, "SaveToolStripButton")
+                                              f.Close()
+                                          End Sub),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f) f.Close()),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "sanadeHogog")),
+                Window(Of M_Frm_As_Asnad_Riz)(Sub(f)
+                                                  Field(Of Control)(f, "t1").Text = CStr(paid.Type)
+                                                  Field(Of Control)(f, "t3").Text = CStr(Year)
+                                                  Field(Of ComboBox)(f, "c2").SelectedIndex = 0
+                                                  Click(f, "ToolStripButton2")
+                                              End Sub),
+                Window(Of M_Frm_As_Asnad_Riz)(Sub(f) Click(f, "ToolStripButton10")),
+                Window(Of M_Frm_As_Asnad_Riz_Sabt)(Sub(f)
+                                                       Click(f, "ToolStripButton15")
+                                                       f.Close()
+                                                   End Sub),
+                Window(Of M_Frm_As_Asnad_Riz)(Sub(f) f.Close()),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "AsnadSadershodeh")),
+                Window(Of M_Frm_As_Asnad)(Sub(f)
+                                              For Each row As DataGridViewRow In Field(Of DataGridView)(f, "DataGridView1").Rows
+                                                  listed.Add(String.Join(" ", {1, 2, 4}.Select(Function(c) Trim(row.Cells(c).Value & ""))))
+                                              Next
+                                              f.Close()
+                                          End Sub))
+        Dim noe As String = "shr_" & Year & "_01_" & paid.Type
+        Dim lines As DataTable = Query("select code_s,code_g,code_k,code_m,sum(mab_bad) bad,sum(mab_bas) bas from sanad2 where noe_atf=@p0 and code_dy=@p1 group by code_s,code_g,code_k,code_m order by code_g desc", noe, Scope)
+        Assert.True(lines.Rows.Count = 2, String.Join(";", lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray))) & " messages: " & String.Join(" / ", Shown))
+        Assert.Equal({"7,1,1,20000000,0", "3,1,1,0,20000000"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", {1, 2, 3, 4, 5}.Select(Function(c) CDec(r(c)).ToString("0")))).ToArray())
+        Assert.Contains(lines.Rows(0)("code_s") & " " & "سند حقوق" & " " & DateFunction.set_name_mah(1), listed)
     End Sub
 
     ' The tax groups the tax list files staff under.

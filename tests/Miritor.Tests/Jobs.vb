@@ -78,6 +78,13 @@ Partial Public Class PayrollTests
     Private Shared Function EarningFor(ByVal name As String, ByVal kind As String, ByVal type As Func(Of Integer)) As Stage()
         Dim stages As New List(Of Stage)(Earnings(name, kind))
         stages.RemoveAt(stages.Count - 1)
+        ' An earning another employment type has: chosen in the list, then its نوع استخدام tab.
+        If Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1", name, Scope).Rows.Count > 0 Then
+            stages = New List(Of Stage) From {stages(0), Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f)
+                                                                                                 ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, name)
+                                                                                                 Tab(f, "TabControl2", "TabItem3")
+                                                                                             End Sub)}
+        End If
         stages.Add(Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f)
                                                           ClickRow(Field(Of DataGridView)(f, "DataGridView3"), 0, CStr(type()))
                                                           Tab(f, "TabControl2", "TabItem4")
@@ -121,7 +128,7 @@ Partial Public Class PayrollTests
                                                   End Sub)}
     End Function
 
-    ' "حکم کارگزینی": a pay decree of the person (the first of its number) under decree type
+    ' "حکم کارگزینی": a pay decree of the person (numbered with their code) under decree type
     ' title and employment type code, issued and in force from Farvardin 1 of this year, its base
     ' pay (حقوق پایه) the given amount a month, in the council's tax group 2 (گروه عادی).
     Private Shared Function Decree(ByVal code As String, ByVal title As String, ByVal type As Func(Of Integer), ByVal typeName As String, ByVal basePay As Decimal) As Stage()
@@ -132,7 +139,7 @@ Partial Public Class PayrollTests
                                               Click(f, "moshakhasat_btn")
                                           End Sub),
                 Window(Of F_Frm_Ev_Ahkam_Moshakhasat)(Sub(f)
-                                                          For Each pair In {({"tt1", title}), ({"t5", "1"}), ({"tt2", CStr(type())}), ({"t7", typeName}),
+                                                          For Each pair In {({"tt1", title}), ({"t5", code}), ({"tt2", CStr(type())}), ({"t7", typeName}),
                                                                             ({"tt5", day}), ({"tt6", day}), ({"tt7", day}), ({"tt8", ""}), ({"tsals", "0"})}
                                                               Field(Of Control)(f, pair(0)).Text = pair(1)
                                                           Next
@@ -173,15 +180,23 @@ Partial Public Class PayrollTests
         Public Code As String
         Public Type As Integer
         Public TypeName As String
-        Public Pay As Decimal = 30000000D
-        Public Tax As Decimal = (30000000D - 27500000D) * 10D / 100D
+        Public Pay As Decimal
+        Public Tax As Decimal
     End Class
 
     Private Shared paidOnce As PaidStaff
 
     Private Shared Function PaidPerson() As PaidStaff
-        If paidOnce IsNot Nothing Then Return paidOnce
-        Dim p As New PaidStaff With {.Code = CStr(New Random().Next(100000, 999999)), .TypeName = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6)}
+        If paidOnce Is Nothing Then paidOnce = PaidAt(30000000D)
+        Return paidOnce
+    End Function
+
+    ' A person paid for Farvardin, as PaidPerson, at the given base pay in an employment type of
+    ' their own; the tax is 10% of what is above 27,500,000 (the council's normal tax group).
+    Private Shared Function PaidAt(ByVal pay As Decimal) As PaidStaff
+        Session()
+        Dim p As New PaidStaff With {.Code = CStr(New Random().Next(100000, 999999)), .TypeName = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6),
+                                     .Pay = pay, .Tax = Math.Max(0D, pay - 27500000D) * 10D / 100D}
         Dim typeCode As Func(Of Integer) = Function() p.Type
         Payroll(EmploymentType(p.TypeName),
                 Window(Of Frm_Main_payroll)(Sub(m) p.Type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", p.TypeName)),
@@ -191,7 +206,6 @@ Partial Public Class PayrollTests
                 DecreeType("حکم استخدام"),
                 Decree(p.Code, "حکم استخدام", typeCode, p.TypeName, p.Pay),
                 MonthlyPay(typeCode, 1))
-        paidOnce = p
         Return p
     End Function
 
