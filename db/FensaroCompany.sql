@@ -6567,28 +6567,30 @@ SELECT b.*
 FROM dbo.[daryaft2tarikhtagir] AS b
 GO
 
+-- The received cheques with what their grid shows: the bank (shobe, bank), the accounts' codes and
+-- names (code_hasab, zirgroh_vabaste) and the first income share (daryaft_daramad) with its account.
 CREATE VIEW [dbo].[daryaft_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_g_daramad_r],
+       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_g_daramad_r],
        (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_b] = b.[code_b] AND x.[code_d] = b.[code_d] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] AND x.[code_sh] = b.[code_sh] AND x.[salmali] = b.[salmali]) AS [code_gv_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramad_r],
-       CAST(NULL AS nvarchar(50)) AS [code_h_h_a],
-       CAST(NULL AS nvarchar(50)) AS [code_h_t_a],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_h_a],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_t_a],
-       CAST(NULL AS nvarchar(50)) AS [code_k_daramad_r],
-       CAST(NULL AS nvarchar(50)) AS [code_m_daramad_r],
-       CAST(NULL AS nvarchar(50)) AS [code_t2_daramad_r],
-       CAST(NULL AS nvarchar(50)) AS [code_t_daramad_r],
+       (SELECT TOP (1) c.[code_h] FROM dbo.[daryaft_daramad] AS x JOIN dbo.[code_hasab] AS c ON c.[code_g] = x.[code_g_daramad] AND c.[code_k] = x.[code_k_daramad] AND c.[code_m] = x.[code_m_daramad] AND c.[code_t] = x.[code_t_daramad] AND c.[code_t2] = x.[code_t2_daramad] AND c.[salmali] = x.[salmali] AND c.[code_dy] = x.[code_dy] WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramad_r],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_h_a] AND x.[code_k] = b.[code_k_h_a] AND x.[code_m] = b.[code_m_h_a] AND x.[code_t] = b.[code_t_h_a] AND x.[code_t2] = b.[code_t2_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_h_a],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_t_a] AND x.[code_k] = b.[code_k_t_a] AND x.[code_m] = b.[code_m_t_a] AND x.[code_t] = b.[code_t_t_a] AND x.[code_t2] = b.[code_t2_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_t_a],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_h_a] AND x.[code_m] = b.[code_zv_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_h_a],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_t_a] AND x.[code_m] = b.[code_zv_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_t_a],
+       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_k_daramad_r],
+       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_m_daramad_r],
+       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t2_daramad_r],
+       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t_daramad_r],
        (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_b] = b.[code_b] AND x.[code_d] = b.[code_d] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] AND x.[code_sh] = b.[code_sh] AND x.[salmali] = b.[salmali]) AS [code_zv_daramad],
        CAST(NULL AS nvarchar(10)) AS [datetavafogi],
        CAST(NULL AS nvarchar(50)) AS [mablag_chek_daramad_r],
-       CAST(NULL AS nvarchar(200)) AS [name_bank_shobe],
-       CAST(NULL AS nvarchar(200)) AS [name_h_daramad_r],
-       CAST(NULL AS nvarchar(200)) AS [name_h_h_a],
-       CAST(NULL AS nvarchar(200)) AS [name_h_t_a],
-       CAST(NULL AS nvarchar(200)) AS [name_h_zv_h_a],
-       CAST(NULL AS nvarchar(200)) AS [name_h_zv_t_a]
+       (SELECT TOP (1) k.[name_b] + N' - ' + x.[fax] FROM dbo.[shobe] AS x LEFT JOIN dbo.[bank] AS k ON k.[code_b] = x.[code_b] AND k.[code_a] = x.[code_a] AND k.[code_dy] = x.[code_dy] WHERE x.[code] = b.[code_bank_shobe] AND x.[code_a] = b.[code_a] AND x.[code_dy] = b.[code_dy]) AS [name_bank_shobe],
+       (SELECT TOP (1) c.[name_m] FROM dbo.[daryaft_daramad] AS x JOIN dbo.[code_hasab] AS c ON c.[code_g] = x.[code_g_daramad] AND c.[code_k] = x.[code_k_daramad] AND c.[code_m] = x.[code_m_daramad] AND c.[code_t] = x.[code_t_daramad] AND c.[code_t2] = x.[code_t2_daramad] AND c.[salmali] = x.[salmali] AND c.[code_dy] = x.[code_dy] WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_daramad_r],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_h_a] AND x.[code_k] = b.[code_k_h_a] AND x.[code_m] = b.[code_m_h_a] AND x.[code_t] = b.[code_t_h_a] AND x.[code_t2] = b.[code_t2_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_h_a],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_t_a] AND x.[code_k] = b.[code_k_t_a] AND x.[code_m] = b.[code_m_t_a] AND x.[code_t] = b.[code_t_t_a] AND x.[code_t2] = b.[code_t2_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_t_a],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_h_a] AND x.[code_m] = b.[code_zv_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_zv_h_a],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_t_a] AND x.[code_m] = b.[code_zv_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_zv_t_a]
 FROM dbo.[daryaft2] AS b
 GO
 

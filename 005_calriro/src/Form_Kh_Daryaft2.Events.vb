@@ -44,10 +44,39 @@ Partial Public Class Form_Kh_Daryaft2
     ''' a cheque cell typed in is saved (sabt2), as the cheque grid of its twin Form_Kh_Pardakht1 does.
     ''' </summary>
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
+        ' A new receipt (a cheque is its first line) gets its header first, as typing its cash
+        ' amount makes it (insert), so the cheque is kept with a receipt number.
+        If Trim(t1.Text) = "" And Val(t4.Text) = 0 Then insert()
         If Trim(t1.Text) <> "" Then insert1()
+    End Sub
+
+    ''' <summary>
+    ''' F1 in the cheque grid, as in the grids of Form_Kh_Pardakht1 and Form_Kh_Aval_Bank_Bargashti_Sandog1:
+    ''' the bank and branch (column 6, Form_Tarif_Bank's list, into cell 32) or the income account
+    ''' (column 7, Form_entakhab_hasab_asli noe 3, into cells 13 to 17), whose share of the cheque is
+    ''' then kept as a typed account code is (test_code_hasab_1); not once the receipt has its voucher.
+    ''' </summary>
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode <> Keys.F1 OrElse DataGridView1.CurrentCell Is Nothing OrElse Val(t4.Text) <> 0 Then Exit Sub
+        If DataGridView1.CurrentCell.ColumnIndex = 6 Then
+            e.Handled = True
+            Form_Tarif_Bank.noe = 1
+            Form_Tarif_Bank.ShowDialog()
+            Form_Tarif_Bank.noe = 0
+        ElseIf DataGridView1.CurrentCell.ColumnIndex = 7 And Trim(DataGridView1.CurrentRow.Cells(1).Value & "") = "چک عادی" Then
+            e.Handled = True
+            Form_sanad_ha1a.s3 = ""
+            Form_entakhab_hasab_asli.noe = 3
+            Form_entakhab_hasab_asli.ShowDialog()
+            Form_entakhab_hasab_asli.noe = 0
+            If Trim(DataGridView1.CurrentRow.Cells(7).Value & "") <> "" Then test_code_hasab_1(True)
+        End If
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         sabt2()
+        ' As on its twin Form_Kh_Daramad1, the cheque total t16 (and with it t17) follows the saved
+        ' cheques, so a receipt of cheques alone has its total for Save.
+        t16.Text = Val(ParamValue("select sum(mablag_chek) from daryaft2 where code_d=@code_d and noe='1' and salmali=@salmali and " & UnitWhere, "@code_d", Val(t1.Text)) & "")
     End Sub
 End Class

@@ -30,7 +30,13 @@ Partial Public Class Form_Kh_Pardakht1
         End Try
 
         Try
-            If DataGridView1.Rows.Count < 1 Then Exit Sub
+            ' In an empty grid the first cheque is added (insert1), a new payment getting its
+            ' header first (insert), as on the receipt's grid.
+            If DataGridView1.Rows.Count < 1 Then
+                If Trim(t1.Text) = "" And Val(t4.Text) = 0 Then insert()
+                If Trim(t1.Text) <> "" Then insert1()
+                Exit Sub
+            End If
             ' CurrentCell may be Nothing when no cell is current. The Catch turns that exception
             ' into the same select-a-row message.
             If DataGridView1.CurrentCell.Selected = False Then

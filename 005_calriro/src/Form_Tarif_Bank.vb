@@ -18,6 +18,9 @@ Public Class Form_Tarif_Bank
     Friend WithEvents ButtonX3 As Button
     Friend WithEvents DataGridView1 As DataGridView
     Public code_b As String = ""
+    ' 1 while the receipt's cheque grid (Form_Kh_Daryaft2, F1 in its bank column) asks for a
+    ' cheque's bank: a double click hands the row's code and bank to the cheque.
+    Public noe As Integer
 
     ' The organisation's rows of bank and of shobe (whose columns for code_sh and code_b are
     ' code_sha and code_b1, as Bravara joins them).
@@ -99,6 +102,16 @@ Public Class Form_Tarif_Bank
         te3.Clear()
         ch1.Checked = False
         db_show()
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        Dim code As String = FormParts.Cell(DataGridView1, "code")
+        If noe <> 1 Or code = "" Then Exit Sub
+        Dim row As DataGridViewRow = Form_Kh_Daryaft2.DataGridView1.CurrentRow
+        row.Cells(32).Value = Val(code)
+        row.Cells(6).Value = FormParts.Cell(DataGridView1, "name_b") & " - " & FormParts.Cell(DataGridView1, "fax")
+        Form_Kh_Daryaft2.sabt2()
+        Close()
     End Sub
 
     Private Sub ButtonX3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonX3.Click

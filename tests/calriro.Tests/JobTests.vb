@@ -300,6 +300,70 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' A cheque-only receipt: "ایجاد سطر" in its empty cheque grid makes the receipt and its first
+    ' cheque, which keeps what is typed into it.
+    <Fact>
+    Public Sub ChequeTypedAsTheFirstLineOfANewReceiptIsKept()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "ودیعه")
+                                   Click(Item(f, "ToolStripMenuItem5"))
+                                   Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   g.CurrentCell = g.Rows(0).Cells(2)
+                                   Typing(g, "700000")
+                               End Sub)
+            Dim cheques = Query("select d.sharh, c.mablag_chek from daryaft2 c join daryaft1 d on d.code_d=c.code_d and d.salmali=c.salmali and d.code_dy=c.code_dy where c.salmali=@y and c.code_dy='0'", args:={"@y", Year})
+            Assert.True(cheques.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"ودیعه", "700000"}, cheques.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+        End Try
+    End Sub
+
+    ' A received cheque's bank (F1 in column 6, the banks' list) and income account (F1 in column 7,
+    ' the account picker) are kept with it: its income share (daryaft_daramad) takes the account and
+    ' the cheque's amount, and the grid's source (daryaft_show) shows the account's code and the bank.
+    <Fact>
+    Public Sub ChequeAccountPickedWithF1IsKeptAsItsIncomeShare()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'", args:={"@y", Year})
+        Exec("insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0')")
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim g As Integer = modPublic.CodeGDaramad
+            Account(Year, "اجاره", g, 1, 2)
+            Dim picked As New List(Of String)
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "اجاره")
+                                   Click(Item(f, "ToolStripMenuItem5"))
+                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   grid.CurrentCell = grid.Rows(0).Cells(2)
+                                   Typing(grid, "400000")
+                                   grid.CurrentCell = grid.Rows(0).Cells(6)
+                                   picked.AddRange(Working(New Action(Sub() Key(grid, Keys.F1)), "Form_Tarif_Bank",
+                                                           Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91")))
+                                   grid.CurrentCell = grid.Rows(0).Cells(7)
+                                   picked.AddRange(Working(New Action(Sub() Key(grid, Keys.F1)), "Form_entakhab_hasab_asli",
+                                                           Sub(p) AccountingWindow.Picking(p, g & "01002")))
+                               End Sub)
+            seen.AddRange(picked)
+            Dim share = Query("select s.code_g_daramad, s.code_k_daramad, s.code_m_daramad, s.mablag_chek, c.code_h_daramad_r, c.name_bank_shobe from daryaft_show c join daryaft_daramad s on s.id=c.id and s.salmali=c.salmali and s.code_dy=c.code_dy where c.salmali=@y and c.code_dy='0'", args:={"@y", Year})
+            Assert.True(share.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({CStr(g), "1", "2", "400000", g & "01002", "ملت - 5566"}, share.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+        End Try
+    End Sub
+
     ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
     Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
