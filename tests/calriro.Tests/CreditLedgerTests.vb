@@ -69,6 +69,37 @@ Public Class CreditLedgerTests
         End Try
     End Sub
 
+    ' A village's ledger whose account is picked among the voucher lines' accounts and their related
+    ' accounts (ButtonX1, "حساب وابسته"): it shows that account's budget and what its line spent.
+    <Fact>
+    Public Sub VillageCreditLedgerShowsTheAccountPickedWithItsRelatedAccount()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        Try
+            Using w = AccountingWindow.Open()
+                set_narmafzar.NoeMali = 3
+                Seed(set_data.id_salmali)
+                Dim listed As String = "", picked As String = ""
+                Dim seen = ClickThrough(w.Item("ButtonItem6"),
+                    Sub(f)
+                        Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                        Press(f, "ButtonX1")
+                        picked = Ctl(Of Control)(f, "TextBox5").Text & " " & Ctl(Of Control)(f, "TextBox6").Text
+                        Press(f, "ToolStripButton3")
+                    End Sub,
+                    Sub(p)
+                        Dim g = Ctl(Of DataGridView)(p, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Bound(r, "code_h") = "801001001").Cells(0)
+                        Press(p, "ToolStripButton1")
+                    End Sub,
+                    Sub(s) listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) r(1) & " " & Val(r(5)) & " " & Val(r(6)))))
+                Assert.Equal("801001001 حقوق کارکنان", picked)
+                Assert.True(listed = " 0 1000000;1 250000 750000", listed & " / " & String.Join(" / ", seen))
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
+
     ' "آمار درآمد و هزینه" of a village: the year's budget of the head picked with its button
     ' against what was spent, the difference and the share.
     <Fact>
