@@ -6301,7 +6301,8 @@ GO
 -- its checks before the call name the accounts used: p_ep_hasab for each person's net pay, p_shobe for
 -- the organisations). The accounts of benefits, deductions, loans and employer obligations are those set
 -- per employment type (*_estekhdam_hesab, as the bonus voucher reads p_mazaya_estekhdam_hesab), found by
--- the name the calculation stores in name_amalkar. noe2 orders the lines: 1 benefits (debit),
+-- the name the calculation stores in name_amalkar; a deduction with no such row (the tax, whose account
+-- معرفی کسورات keeps on its first tab) books to its own account in p_av_moarefi_kosorat, where one is set. noe2 orders the lines: 1 benefits (debit),
 -- 2 deductions and loans (credit), 3 employer obligations (debit), 4 the same owed to their organisation's
 -- branch (credit), 5 net pay to each person's payable account (credit, row sum_daryafti).
 CREATE FUNCTION [dbo].[p_sanad_hogog_f] (@code_da char(10), @code_dy nvarchar(50), @salmali int, @code_estekhdam int, @sal int, @mah int)
@@ -6317,6 +6318,13 @@ SELECT e.code_g, e.code_k, e.code_m, e.code_t, e.code_t2, e.code_v1, e.code_v2, 
 FROM dbo.p_M_Mohasebe_Hogog AS h
      INNER JOIN dbo.p_kosorat_estekhdam_hesab AS e ON e.name_kosorat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy
 WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+UNION ALL
+SELECT m.code_g, m.code_k, m.code_m, m.code_t, m.code_t2, m.code_v1, m.code_v2, m.code_m1, m.code_m2, m.code_m3,
+       0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
+FROM dbo.p_M_Mohasebe_Hogog AS h
+     INNER JOIN dbo.p_av_moarefi_kosorat AS m ON m.name_kosorat = h.name_amalkar AND m.code_g > 0 AND m.code_a = h.code_a AND m.code_sh = h.code_sh AND m.code_b = h.code_b AND m.code_da = h.code_da AND m.code_dy = h.code_dy
+WHERE h.code_da = @code_da AND h.code_dy = @code_dy AND h.code_estakhdam = @code_estekhdam AND h.sal_jari = @sal AND h.mah_jari = @mah
+  AND NOT EXISTS (SELECT 1 FROM dbo.p_kosorat_estekhdam_hesab AS e WHERE e.name_kosorat = h.name_amalkar AND e.code_estekhdam = h.code_estakhdam AND e.code_a = h.code_a AND e.code_sh = h.code_sh AND e.code_b = h.code_b AND e.code_da = h.code_da AND e.code_dy = h.code_dy)
 UNION ALL
 SELECT e.code_g, e.code_k, e.code_m, e.code_t, 0, N'0', N'0', 0, 0, 0,
        0, h.magdar, 2, h.code_p, h.name_amalkar, h.code_a, h.code_sh, h.code_b, h.code_da, h.code_dy
