@@ -202,37 +202,7 @@ Partial Public Class PayrollTests
     Public Sub IssuedPayrollVouchersAreListed()
         Dim paid As PaidStaff = PaidAt(20000000D)
         Dim listed As New List(Of String)
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
-                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
-                                                      Field(Of Control)(f, "TextBox1").Text = paid.Code
-                                                      Click(f, "ButtonX13")
-                                                  End Sub),
-                Window(Of C_Frm_Ep_hesab)(Sub(f) Press(f, "t1", Keys.F1)),
-                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker)
-                                                                  ' "همه حسابها": the picker shows the personnel costs alone until it is ticked.
-                                                                  Dim all As CheckBox = Field(Of CheckBox)(picker, "CheckBox22")
-                                                                  all.Checked = True
-                                                                  Invoke(picker, "CheckBox22_Click", all, EventArgs.Empty)
-                                                                  Pick(picker, "301001")
-                                                              End Sub),
-                Window(Of C_Frm_Ep_hesab)(Sub(f)
-                                              Click(f, "SaveToolStripButton")
-                                              f.Close()
-                                          End Sub),
-                Window(Of C_Frm_Etlate_persnel12)(Sub(f) f.Close()),
-                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "sanadeHogog")),
-                Window(Of M_Frm_As_Asnad_Riz)(Sub(f)
-                                                  Field(Of Control)(f, "t1").Text = CStr(paid.Type)
-                                                  Field(Of Control)(f, "t3").Text = CStr(Year)
-                                                  Field(Of ComboBox)(f, "c2").SelectedIndex = 0
-                                                  Click(f, "ToolStripButton2")
-                                              End Sub),
-                Window(Of M_Frm_As_Asnad_Riz)(Sub(f) Click(f, "ToolStripButton10")),
-                Window(Of M_Frm_As_Asnad_Riz_Sabt)(Sub(f)
-                                                       Click(f, "ToolStripButton15")
-                                                       f.Close()
-                                                   End Sub),
-                Window(Of M_Frm_As_Asnad_Riz)(Sub(f) f.Close()),
+        Payroll(PayrollVoucher(paid),
                 Window(Of Frm_Main_payroll)(Sub(main) Click(main, "AsnadSadershodeh")),
                 Window(Of M_Frm_As_Asnad)(Sub(f)
                                               For Each row As DataGridViewRow In Field(Of DataGridView)(f, "DataGridView1").Rows
@@ -240,10 +210,8 @@ Partial Public Class PayrollTests
                                               Next
                                               f.Close()
                                           End Sub))
-        Dim noe As String = "shr_" & Year & "_01_" & paid.Type
-        Dim lines As DataTable = Query("select code_s,code_g,code_k,code_m,sum(mab_bad) bad,sum(mab_bas) bas from sanad2 where noe_atf=@p0 and code_dy=@p1 group by code_s,code_g,code_k,code_m order by code_g desc", noe, Scope)
-        Assert.True(lines.Rows.Count = 2, String.Join(";", lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray))) & " messages: " & String.Join(" / ", Shown))
-        Assert.Equal({"7,1,1,20000000,0", "3,1,1,0,20000000"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", {1, 2, 3, 4, 5}.Select(Function(c) CDec(r(c)).ToString("0")))).ToArray())
+        Dim lines As DataTable = VoucherLines(paid)
+        Assert.Equal({"7,1,1,20000000,0", "3,1,1,0,20000000"}, Booked(lines))
         Assert.Contains(lines.Rows(0)("code_s") & " " & "سند حقوق" & " " & DateFunction.set_name_mah(1), listed)
     End Sub
 

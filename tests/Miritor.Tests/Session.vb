@@ -81,9 +81,11 @@ Partial Public Class PayrollTests
             Query("insert into sal_mali(code,name,shoro,payan,code_a,code_sh,code_b,code_da,code_dy) values(@p0,@p1,@p2,@p3,'0','0','0','0',@p4)", y - Year + 2, CStr(y), y & "/01/01", y & "/12/29", Scope)
             Query("insert into kol_hasab(salmali,code_g,code_k,name_k,code_h,code_a,code_sh,code_b,code_da,code_dy) values(@p0,7,1,N'هزینه های پرسنلی','701','0','0','0','0',@p1)", y - Year + 2, Scope)
             Query("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values(@p0,7,1,1,N'حقوق و دستمزد','701001','0','0','0','0',@p1)", y - Year + 2, Scope)
-            ' The current liabilities: the salaries payable, which the payroll voucher credits.
+            ' The current liabilities: the salaries payable, which the payroll voucher credits, and
+            ' the tax withheld from them.
             Query("insert into kol_hasab(salmali,code_g,code_k,name_k,code_h,code_a,code_sh,code_b,code_da,code_dy) values(@p0,3,1,N'بدهی های جاری','301','0','0','0','0',@p1)", y - Year + 2, Scope)
             Query("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values(@p0,3,1,1,N'حقوق پرداختنی','301001','0','0','0','0',@p1)", y - Year + 2, Scope)
+            Query("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) values(@p0,3,1,2,N'مالیات حقوق پرداختنی','301002','0','0','0','0',@p1)", y - Year + 2, Scope)
         Next
     End Sub
 
