@@ -859,8 +859,8 @@ CREATE TABLE [dbo].[daryaft2] (
     [noe] smallint NULL DEFAULT ((0)),
     [salmali_aval] nvarchar(50) NULL,
     [Sabt] bit NULL DEFAULT ((0)),
-    [vaziat] nvarchar(50) NULL,
-    [vaziat_farsi] nvarchar(50) NULL,
+    [vaziat] nvarchar(50) NULL DEFAULT (N'nazdesandog'),
+    [vaziat_farsi] nvarchar(50) NULL DEFAULT (N'نزد صندوق'),
     [date_daryaft] nvarchar(10) NULL,
     [saheb_chek] nvarchar(50) NULL,
     [code_a] char(10) NULL,
@@ -5857,12 +5857,6 @@ CREATE TABLE [dbo].[DatstrasiHesab] (
 )
 GO
 
--- The cheques received (daryaft2 lines) that a deposit to the bank (Form_Kh_Nagd) picks from: r_d is
--- the line, code the deposit it went into (IdNagde, 0 before), noe_nomayesh 3 (shown in both lists).
-CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
-SELECT d.*, d.r AS r_d, d.IdNagde AS code, 3 AS noe_nomayesh FROM dbo.daryaft2 AS d
-GO
-
 -- The cheques received (daryaft2 lines) that collection or return (Form_Kh_Vosol1) picks from.
 CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
 SELECT d.* FROM dbo.daryaft2 AS d
@@ -6674,19 +6668,62 @@ SELECT b.*,
 FROM dbo.[nagde_vagozari_bank] AS b
 GO
 
+-- A cashing or deposit document (nagde_vagozari_daryafty1) with its bank account's code and name.
 CREATE VIEW [dbo].[nagde_vagozari_daryafty1_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_hb],
-       CAST(NULL AS nvarchar(200)) AS [name_hb],
+       k.code_h AS [code_hb],
+       k.name_m AS [name_hb],
        CAST(NULL AS bit) AS [Sabt]
 FROM dbo.[nagde_vagozari_daryafty1] AS b
+LEFT JOIN dbo.code_hasab AS k ON k.salmali = b.salmali AND k.code_g = b.code_gb AND k.code_k = b.code_kb AND k.code_m = b.code_mb AND k.code_t = b.code_tb AND k.code_t2 = b.code_t2b
+     AND k.code_a = b.code_a AND k.code_sh = b.code_sh AND k.code_b = b.code_b AND k.code_da = b.code_da AND k.code_dy = b.code_dy
 GO
 
+-- One line per cheque of a cashing or deposit document: the document with its bank, the cheque's id and amount.
 CREATE VIEW [dbo].[nagde_vagozari_daryafty_show] AS
 SELECT b.*,
-       CAST(NULL AS smallint) AS [id],
-       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
-FROM dbo.[nagde_vagozari_daryafty1] AS b
+       d.[id],
+       d.[mablag_chek]
+FROM dbo.[nagde_vagozari_daryafty1_show] AS b
+JOIN dbo.nagde_vagozari_daryafty2 AS n ON n.code = b.code AND n.salmali = b.salmali AND n.code_a = b.code_a AND n.code_sh = b.code_sh AND n.code_b = b.code_b AND n.code_da = b.code_da AND n.code_dy = b.code_dy
+JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_a = n.code_a AND d.code_sh = n.code_sh AND d.code_b = n.code_b AND d.code_da = n.code_da AND d.code_dy = n.code_dy
+GO
+
+-- The cheques received (daryaft2 lines, noe 1) that a cashing or deposit (Form_Kh_Nagd) lists by
+-- position: those at the cashbox, code 0 and unticked, with the accounts a deposit books them to from the
+-- defaults (pish_farz: debit the cheques at the banks, credit their contra account) and their status now;
+-- and those a document (code) holds, ticked, with the accounts, earlier status and line (id_r) it stored
+-- and its bank. noe_nomayesh 3: listed for cashing and deposit alike. r_d is the receipt's line.
+CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r AS r_d, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
+       d.name_bank AS name_bank_shobe, 0 AS code, 3 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
+       CAST(NULL AS nvarchar(50)) AS code_h_bankr, CAST(NULL AS nvarchar(200)) AS name_h_bankr, 0 AS code_g_bankr, 0 AS code_k_bankr, 0 AS code_m_bankr, 0 AS code_t_bankr, 0 AS code_t2_bankr,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
+       CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas,
+       0 AS code_g_daramad_r, 0 AS code_k_daramad_r, 0 AS code_m_daramad_r, 0 AS code_t_daramad_r, 0 AS code_t2_daramad_r
+FROM dbo.daryaft2 AS d
+LEFT JOIN dbo.pish_farz AS b ON b.salmali = d.salmali AND b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b AND b.code_da = d.code_da AND b.code_dy = d.code_dy
+     AND b.name_h IN (N'اسناد دریافتنی نزد بانکها', N'اسناد دريافتني نزد بانکها')
+LEFT JOIN dbo.pish_farz AS c ON c.salmali = d.salmali AND c.code_a = d.code_a AND c.code_sh = d.code_sh AND c.code_b = d.code_b AND c.code_da = d.code_da AND c.code_dy = d.code_dy
+     AND c.name_h IN (N'طرف اسناد دریافتنی نزد بانکها', N'طرف اسناد دريافتني نزد بانکها')
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = d.salmali AND hb.code_g = b.code_g AND hb.code_k = b.code_k AND hb.code_m = b.code_m AND hb.code_t = b.code_t AND hb.code_t2 = b.code_t2 AND hb.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = d.salmali AND hc.code_g = c.code_g AND hc.code_k = c.code_k AND hc.code_m = c.code_m AND hc.code_t = c.code_t AND hc.code_t2 = c.code_t2 AND hc.code_dy = d.code_dy
+WHERE d.noe = 1 AND d.vaziat IN ('nazdesandog', 'bargashti', 'nazdesandogbargashti')
+UNION ALL
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
+       d.name_bank, n.code, 3, CAST(1 AS bit), n.id_r, n.vaziatgabi, n.vaziat_farsi,
+       hk.code_h, hk.name_m, h.code_gb, h.code_kb, h.code_mb, h.code_tb, h.code_t2b,
+       n.code_g_bad, n.code_k_bad, n.code_m_bad, n.code_t_bad, n.code_t2_bad, n.code_gv_bad, n.code_zv_bad,
+       n.code_g_bas, n.code_k_bas, n.code_m_bas, n.code_t_bas, n.code_t2_bas, n.code_gv_bas, n.code_zv_bas,
+       hb.code_h, hb.name_m, hc.code_h, hc.name_m, NULL, NULL, NULL, NULL, 0, 0, 0, 0, 0
+FROM dbo.nagde_vagozari_daryafty2 AS n
+JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_a = n.code_a AND d.code_sh = n.code_sh AND d.code_b = n.code_b AND d.code_da = n.code_da AND d.code_dy = n.code_dy
+JOIN dbo.nagde_vagozari_daryafty1 AS h ON h.code = n.code AND h.salmali = n.salmali AND h.code_a = n.code_a AND h.code_sh = n.code_sh AND h.code_b = n.code_b AND h.code_da = n.code_da AND h.code_dy = n.code_dy
+LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = h.salmali AND hk.code_g = h.code_gb AND hk.code_k = h.code_kb AND hk.code_m = h.code_mb AND hk.code_t = h.code_tb AND hk.code_t2 = h.code_t2b AND hk.code_dy = h.code_dy
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = n.salmali AND hb.code_g = n.code_g_bad AND hb.code_k = n.code_k_bad AND hb.code_m = n.code_m_bad AND hb.code_t = n.code_t_bad AND hb.code_t2 = n.code_t2_bad AND hb.code_dy = n.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = n.salmali AND hc.code_g = n.code_g_bas AND hc.code_k = n.code_k_bas AND hc.code_m = n.code_m_bas AND hc.code_t = n.code_t_bas AND hc.code_t2 = n.code_t2_bas AND hc.code_dy = n.code_dy
 GO
 
 CREATE VIEW [dbo].[p_As_Pardakht_alalhasab_show] AS

@@ -121,7 +121,7 @@ Partial Public Class Form_Kh_Nagd
         Dim dtmax As New Data.DataTable
         ' MAX over no matching rows still returns one row holding NULL, so Val gives 0 and the
         ' next code is 1.
-        dtmax = objDbfunctions.FunQry("SELECT max(code) as [max] FROM  nagde_vagozari_daryafty1  where salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
+        dtmax = objDbfunctions.FunQry("SELECT max(code) as [max] FROM  nagde_vagozari_daryafty1  where salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
         If dtmax.Rows.Count > 0 Then
             max_code = Val(dtmax.Rows(0).Item(0).ToString) + 1
         Else

@@ -80,6 +80,70 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' A cheque received with a receipt (دریافت: its row made with the grid's "ایجاد سطر" and typed) is
+    ' deposited through "نقد و واگذاری": deposit chosen, the bank picked with F1, the cheques loaded and
+    ' this one ticked; Save books the deposit: debit the cheques at the banks and credit their contra
+    ' account (the defaults), and the receipt's cheques-at-the-cashbox pair reversed. The cheque is then
+    ' at that bank.
+    <Fact>
+    Public Sub ReceivedChequeIsDepositedAtTheBank()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
+                If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                ' The cheque accounts of the year's defaults (پیش فرض ها), off the balance sheet.
+                For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
+                    Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = If(CInt(d(1)) <= 2, 1, 2)
+                    Account(y, d(0), 9, k, m)
+                    Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
+                Next
+                Dim seen = ClickThrough(w.Item("دریافتToolStripMenuItem1"),
+                    Sub(f)
+                        TypeIn(f, "t15", "اجاره")
+                        Ctl(Of CheckBox)(f, "ch1").Checked = True
+                        TypeIn(f, "t13", "250000")
+                        Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                        Press(f, "ToolStripMenuItem5")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, "1403/05/01"})}
+                            g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                            Typing(g, CStr(cell(1)))
+                        Next
+                    End Sub)
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        TypeIn(f, "t6", "واگذاری به بانک ملی")
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456")
+                        g.CurrentCell = row.Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim cheque = Query("select vaziat, code_g_bank, code_k_bank, code_m_bank, code_t_bank, IdNagde from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y})
+                Assert.True(cheque.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.True("nazdebank:1:11:2:1" = String.Join(":", cheque.Rows(0).ItemArray.Take(5).Select(Function(v) v.ToString().Trim())), String.Join(":", cheque.Rows(0).ItemArray) & " / " & String.Join(" / ", seen))
+                Dim deposit = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(deposit.Rows.Count = 1 AndAlso Val(deposit.Rows(0)("code_s").ToString()) > 0, String.Join(" / ", seen))
+                Assert.Equal({"9-15-2:400000:0", "9-16-2:0:400000", "9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(deposit.Rows(0)("code_s")), "نقد چک"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit.
+    Private Function VoucherLines(y As Integer, code_s As Integer, kind As String) As String()
+        Return Query("select code_g, code_k, code_m, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and noe_atf=@n and code_dy='0' order by r", args:={"@y", y, "@s", code_s, "@n", kind}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "-" & r(1).ToString().Trim() & "-" & r(2).ToString().Trim() & ":" & CDec(r(3)).ToString("0") & ":" & CDec(r(4)).ToString("0")).ToArray()
+    End Function
+
     ' The taxpayer terminal's sheet (ثبت درآمد پایانه مودیان): a new sheet with its place of receipt
     ' picked by F1 and its description is written when Enter is pressed in the description; its
     ' first line then shows, and the account code, quantity and unit price typed into it are saved.
