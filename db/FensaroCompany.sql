@@ -5857,11 +5857,6 @@ CREATE TABLE [dbo].[DatstrasiHesab] (
 )
 GO
 
--- The cheques received (daryaft2 lines) that collection or return (Form_Kh_Vosol1) picks from.
-CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
-SELECT d.* FROM dbo.daryaft2 AS d
-GO
-
 CREATE TABLE [dbo].[GimatGathe] (
     [IdGa] int NULL,
     [GimatGA] nvarchar(50) NULL,
@@ -6660,10 +6655,12 @@ SELECT b.*,
 FROM dbo.[nagde_vagozari_bank] AS b
 GO
 
+-- The bank lines of a cashing or deposit (one per income line of a cheque) with that income line's amount.
 CREATE VIEW [dbo].[nagde_vagozari_bank_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
-       CAST(NULL AS numeric(15, 0)) AS [mablag_chek],
+       (SELECT SUM(x.mablag_chek) FROM dbo.daryaft_daramad AS x WHERE x.id = b.id AND x.salmali = b.salmali AND x.code_dy = b.code_dy AND x.code_g_daramad = b.code_g_daramad
+         AND x.code_k_daramad = b.code_k_daramad AND x.code_m_daramad = b.code_m_daramad AND x.code_t_daramad = b.code_t_daramad AND x.code_t2_daramad = b.code_t2_daramad) AS [mablag_chek],
        CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
 FROM dbo.[nagde_vagozari_bank] AS b
 GO
@@ -6722,6 +6719,71 @@ FROM dbo.nagde_vagozari_daryafty2 AS n
 JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_a = n.code_a AND d.code_sh = n.code_sh AND d.code_b = n.code_b AND d.code_da = n.code_da AND d.code_dy = n.code_dy
 JOIN dbo.nagde_vagozari_daryafty1 AS h ON h.code = n.code AND h.salmali = n.salmali AND h.code_a = n.code_a AND h.code_sh = n.code_sh AND h.code_b = n.code_b AND h.code_da = n.code_da AND h.code_dy = n.code_dy
 LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = h.salmali AND hk.code_g = h.code_gb AND hk.code_k = h.code_kb AND hk.code_m = h.code_mb AND hk.code_t = h.code_tb AND hk.code_t2 = h.code_t2b AND hk.code_dy = h.code_dy
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = n.salmali AND hb.code_g = n.code_g_bad AND hb.code_k = n.code_k_bad AND hb.code_m = n.code_m_bad AND hb.code_t = n.code_t_bad AND hb.code_t2 = n.code_t2_bad AND hb.code_dy = n.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = n.salmali AND hc.code_g = n.code_g_bas AND hc.code_k = n.code_k_bas AND hc.code_m = n.code_m_bas AND hc.code_t = n.code_t_bas AND hc.code_t2 = n.code_t2_bas AND hc.code_dy = n.code_dy
+GO
+
+-- The cheques received (daryaft2 lines, noe 1) that collection, bounce or return to the cashbox
+-- (Form_Kh_Vosol1) lists by position: each cheque at a bank (the bank the deposit gave it), code 0 and
+-- unticked, once per operation with the pair its voucher books from the defaults (pish_farz):
+-- noe_nomayesh 1 collection (the banks' cheque pair reversed), 2 bounce (the bounced cheques' pair),
+-- 4 back to the cashbox (the cashbox pair); and those a document (code) holds, ticked, noe_nomayesh 3,
+-- with the bank, accounts, earlier status and deposit line (IdNagde) it stored.
+CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
+       0 AS code, 1 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
+       d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
+       CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
+FROM dbo.daryaft2 AS d
+LEFT JOIN dbo.pish_farz AS b ON b.salmali = d.salmali AND b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b AND b.code_da = d.code_da AND b.code_dy = d.code_dy AND b.name_h IN (N'طرف اسناد دریافتنی نزد بانکها', N'طرف اسناد دريافتني نزد بانکها')
+LEFT JOIN dbo.pish_farz AS c ON c.salmali = d.salmali AND c.code_a = d.code_a AND c.code_sh = d.code_sh AND c.code_b = d.code_b AND c.code_da = d.code_da AND c.code_dy = d.code_dy AND c.name_h IN (N'اسناد دریافتنی نزد بانکها', N'اسناد دريافتني نزد بانکها')
+LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = d.salmali AND hk.code_g = d.code_g_bank AND hk.code_k = d.code_k_bank AND hk.code_m = d.code_m_bank AND hk.code_t = d.code_t_bank AND hk.code_t2 = d.code_t2_bank AND hk.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = d.salmali AND hb.code_g = b.code_g AND hb.code_k = b.code_k AND hb.code_m = b.code_m AND hb.code_t = b.code_t AND hb.code_t2 = b.code_t2 AND hb.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = d.salmali AND hc.code_g = c.code_g AND hc.code_k = c.code_k AND hc.code_m = c.code_m AND hc.code_t = c.code_t AND hc.code_t2 = c.code_t2 AND hc.code_dy = d.code_dy
+WHERE d.noe = 1 AND d.vaziat = 'nazdebank'
+UNION ALL
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
+       0 AS code, 2 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
+       d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
+       CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
+FROM dbo.daryaft2 AS d
+LEFT JOIN dbo.pish_farz AS b ON b.salmali = d.salmali AND b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b AND b.code_da = d.code_da AND b.code_dy = d.code_dy AND b.name_h IN (N'اسناد دریافتنی برگشتی', N'اسناد دريافتني برگشتي')
+LEFT JOIN dbo.pish_farz AS c ON c.salmali = d.salmali AND c.code_a = d.code_a AND c.code_sh = d.code_sh AND c.code_b = d.code_b AND c.code_da = d.code_da AND c.code_dy = d.code_dy AND c.name_h IN (N'طرف اسناد دریافتنی برگشتی', N'طرف اسناد دريافتني برگشتي')
+LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = d.salmali AND hk.code_g = d.code_g_bank AND hk.code_k = d.code_k_bank AND hk.code_m = d.code_m_bank AND hk.code_t = d.code_t_bank AND hk.code_t2 = d.code_t2_bank AND hk.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = d.salmali AND hb.code_g = b.code_g AND hb.code_k = b.code_k AND hb.code_m = b.code_m AND hb.code_t = b.code_t AND hb.code_t2 = b.code_t2 AND hb.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = d.salmali AND hc.code_g = c.code_g AND hc.code_k = c.code_k AND hc.code_m = c.code_m AND hc.code_t = c.code_t AND hc.code_t2 = c.code_t2 AND hc.code_dy = d.code_dy
+WHERE d.noe = 1 AND d.vaziat = 'nazdebank'
+UNION ALL
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
+       0 AS code, 4 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
+       d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
+       CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
+FROM dbo.daryaft2 AS d
+LEFT JOIN dbo.pish_farz AS b ON b.salmali = d.salmali AND b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b AND b.code_da = d.code_da AND b.code_dy = d.code_dy AND b.name_h IN (N'اسناد دریافتنی نزد صندوق', N'اسناد دريافتني نزد صندوق')
+LEFT JOIN dbo.pish_farz AS c ON c.salmali = d.salmali AND c.code_a = d.code_a AND c.code_sh = d.code_sh AND c.code_b = d.code_b AND c.code_da = d.code_da AND c.code_dy = d.code_dy AND c.name_h IN (N'طرف اسناد دریافتنی نزد صندوق', N'طرف اسناد دريافتني نزد صندوق')
+LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = d.salmali AND hk.code_g = d.code_g_bank AND hk.code_k = d.code_k_bank AND hk.code_m = d.code_m_bank AND hk.code_t = d.code_t_bank AND hk.code_t2 = d.code_t2_bank AND hk.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = d.salmali AND hb.code_g = b.code_g AND hb.code_k = b.code_k AND hb.code_m = b.code_m AND hb.code_t = b.code_t AND hb.code_t2 = b.code_t2 AND hb.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = d.salmali AND hc.code_g = c.code_g AND hc.code_k = c.code_k AND hc.code_m = c.code_m AND hc.code_t = c.code_t AND hc.code_t2 = c.code_t2 AND hc.code_dy = d.code_dy
+WHERE d.noe = 1 AND d.vaziat = 'nazdebank'
+UNION ALL
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank,
+       n.code, 3, CAST(1 AS bit), n.vaziatgabi, n.vaziat_farsi, n.IdNagde,
+       n.code_g_bank, n.code_k_bank, n.code_m_bank, n.code_t_bank, n.code_t2_bank, hk.code_h, hk.name_m,
+       n.code_g_bad, n.code_k_bad, n.code_m_bad, n.code_t_bad, n.code_t2_bad, n.code_gv_bad, n.code_zv_bad,
+       n.code_g_bas, n.code_k_bas, n.code_m_bas, n.code_t_bas, n.code_t2_bas, n.code_gv_bas, n.code_zv_bas,
+       hb.code_h, hb.name_m, hc.code_h, hc.name_m, NULL, NULL, NULL, NULL
+FROM dbo.vosol_bargashti2 AS n
+JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_a = n.code_a AND d.code_sh = n.code_sh AND d.code_b = n.code_b AND d.code_da = n.code_da AND d.code_dy = n.code_dy
+LEFT JOIN dbo.code_hasab AS hk ON hk.salmali = n.salmali AND hk.code_g = n.code_g_bank AND hk.code_k = n.code_k_bank AND hk.code_m = n.code_m_bank AND hk.code_t = n.code_t_bank AND hk.code_t2 = n.code_t2_bank AND hk.code_dy = n.code_dy
 LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = n.salmali AND hb.code_g = n.code_g_bad AND hb.code_k = n.code_k_bad AND hb.code_m = n.code_m_bad AND hb.code_t = n.code_t_bad AND hb.code_t2 = n.code_t2_bad AND hb.code_dy = n.code_dy
 LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = n.salmali AND hc.code_g = n.code_g_bas AND hc.code_k = n.code_k_bas AND hc.code_m = n.code_m_bas AND hc.code_t = n.code_t_bas AND hc.code_t2 = n.code_t2_bas AND hc.code_dy = n.code_dy
 GO
@@ -7167,10 +7229,14 @@ SELECT b.*,
 FROM dbo.[View_Khanevar] AS b
 GO
 
+-- One line per cheque of a collection, bounce or return document: the document, the cheque's id and amount.
 CREATE VIEW [dbo].[vosol_bargashti_show] AS
 SELECT b.*,
-       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
+       d.[id],
+       d.[mablag_chek]
 FROM dbo.[vosol_bargashti1] AS b
+JOIN dbo.vosol_bargashti2 AS n ON n.code = b.code AND n.salmali = b.salmali AND n.code_a = b.code_a AND n.code_sh = b.code_sh AND n.code_b = b.code_b AND n.code_da = b.code_da AND n.code_dy = b.code_dy
+JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_a = n.code_a AND d.code_sh = n.code_sh AND d.code_b = n.code_b AND d.code_da = n.code_da AND d.code_dy = n.code_dy
 GO
 
 CREATE  VIEW   budje_pishnahadi_daramad_show AS SELECT      serch_hasab.salmali, serch_hasab.code_g, serch_hasab.code_k, serch_hasab.code_m, serch_hasab.code_t, serch_hasab.code_t2, serch_hasab.name_t2,        serch_hasab.code_h_t2, serch_hasab.code_a, serch_hasab.code_sh, serch_hasab.code_b, serch_hasab.code_da, serch_hasab.code_dy,    budje_pishnahadi_daramad_1.mab_p_v_g_dore_gabl, budje_pishnahadi_daramad_1.mab_p_b_m_dore_gabl, budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord,          budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord, budje_pishnahadi_daramad_1.mab_boje_p, budje_pishnahadi_daramad_1.sahm_jari,         budje_pishnahadi_daramad_1.mab_p_v_g_sa_mabna_baravord + budje_pishnahadi_daramad_1.mab_p_v_g_noh_mabna_baravord AS sum_mab_p_v_g, budje_pishnahadi_daramad_1.mab_boje_m,         budje_pishnahadi_daramad_1.sahm_jari_m, budje_pishnahadi_daramad_1.mab_boje_motamem, budje_pishnahadi_daramad_1.sahm_jarie_motamem, budje_pishnahadi_daramad_1.mab_boje_motamem_p,        budje_pishnahadi_daramad_1.sahm_jarie_motamem_p, serch_hasab.code_hk, serch_hasab.name_k, serch_hasab.code_hm, serch_hasab.name_m, serch_hasab.code_ht,       serch_hasab.name_t,  budje_pishnahadi_daramad_1.MR5     FROM          budje_pishnahadi_daramad AS budje_pishnahadi_daramad_1 RIGHT OUTER JOIN       serch_hasab ON budje_pishnahadi_daramad_1.salmali = serch_hasab.salmali AND budje_pishnahadi_daramad_1.code_g = serch_hasab.code_g AND      budje_pishnahadi_daramad_1.code_k = serch_hasab.code_k AND budje_pishnahadi_daramad_1.code_m = serch_hasab.code_m AND       budje_pishnahadi_daramad_1.code_t = serch_hasab.code_t AND budje_pishnahadi_daramad_1.code_t2 = serch_hasab.code_t2 AND     budje_pishnahadi_daramad_1.code_a = serch_hasab.code_a AND budje_pishnahadi_daramad_1.code_sh = serch_hasab.code_sh AND     budje_pishnahadi_daramad_1.code_b = serch_hasab.code_b AND budje_pishnahadi_daramad_1.code_da = serch_hasab.code_da AND         budje_pishnahadi_daramad_1.code_dy = serch_hasab.code_dy WHERE        (serch_hasab.code_g = '7') AND (serch_hasab.code_t2 > 0)
