@@ -80,39 +80,18 @@ Public Class TreasuryTests
         End Try
     End Sub
 
-    ' A cheque received with a receipt (دریافت: its row made with the grid's "ایجاد سطر" and typed) is
-    ' deposited through "نقد و واگذاری": deposit chosen, the bank picked with F1, the cheques loaded and
-    ' this one ticked; Save books the deposit: debit the cheques at the banks and credit their contra
-    ' account (the defaults), and the receipt's cheques-at-the-cashbox pair reversed. The cheque is then
-    ' at that bank.
+    ' A cheque received with a receipt (ReceivedCheque) is deposited through "نقد و واگذاری": deposit
+    ' chosen, the bank picked with F1, the cheques loaded and this one ticked; Save books the deposit:
+    ' debit the cheques at the banks and credit their contra account (the defaults), and the
+    ' receipt's cheques-at-the-cashbox pair reversed. The cheque is then at that bank.
     <Fact>
     Public Sub ReceivedChequeIsDepositedAtTheBank()
         set_narmafzar.system_daryaft = True
         Try
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
-                Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
-                If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
                 Account(y, "بانک ملی", 1, 11, 2, 1)
-                ' The cheque accounts of the year's defaults (پیش فرض ها), off the balance sheet.
-                For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
-                    Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = If(CInt(d(1)) <= 2, 1, 2)
-                    Account(y, d(0), 9, k, m)
-                    Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
-                Next
-                Dim seen = ClickThrough(w.Item("دریافتToolStripMenuItem1"),
-                    Sub(f)
-                        TypeIn(f, "t15", "اجاره")
-                        Ctl(Of CheckBox)(f, "ch1").Checked = True
-                        TypeIn(f, "t13", "250000")
-                        Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
-                        Press(f, "ToolStripMenuItem5")
-                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, "1403/05/01"})}
-                            g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
-                            Typing(g, CStr(cell(1)))
-                        Next
-                    End Sub)
+                Dim seen = ReceivedCheque(w, y)
                 seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
                     Sub(f)
                         TypeIn(f, "t6", "واگذاری به بانک ملی")
@@ -120,16 +99,15 @@ Public Class TreasuryTests
                         Key(Ctl(Of Control)(f, "t4"), Keys.F1)
                         Press(f, "ButtonX1")
                         Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456")
-                        g.CurrentCell = row.Cells(8)
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
                         Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
                         Press(f, "SaveToolStripButton")
                     End Sub,
                     Sub(p) Picking(p, "111002001"),
                     Sub(v) Press(v, "NewToolStripButton")))
-                Dim cheque = Query("select vaziat, code_g_bank, code_k_bank, code_m_bank, code_t_bank, IdNagde from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y})
+                Dim cheque = Query("select vaziat, code_g_bank, code_k_bank, code_m_bank, code_t_bank from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y})
                 Assert.True(cheque.Rows.Count = 1, String.Join(" / ", seen))
-                Assert.True("nazdebank:1:11:2:1" = String.Join(":", cheque.Rows(0).ItemArray.Take(5).Select(Function(v) v.ToString().Trim())), String.Join(":", cheque.Rows(0).ItemArray) & " / " & String.Join(" / ", seen))
+                Assert.Equal("nazdebank:1:11:2:1", String.Join(":", cheque.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim())))
                 Dim deposit = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(deposit.Rows.Count = 1 AndAlso Val(deposit.Rows(0)("code_s").ToString()) > 0, String.Join(" / ", seen))
                 Assert.Equal({"9-15-2:400000:0", "9-16-2:0:400000", "9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(deposit.Rows(0)("code_s")), "نقد چک"))
@@ -138,6 +116,66 @@ Public Class TreasuryTests
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
+
+    ' "اسناد سررسید نشده" lists a received cheque at the cashbox that falls due after the document's
+    ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque; Save books it:
+    ' debit the cheques at the cashbox, credit their contra account.
+    <Fact>
+    Public Sub ChequeNotYetDueIsBookedAtTheCashbox()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft1kh where salmali=@y and code_dy='0'", args:={"@y", y})
+                Dim seen = ReceivedCheque(w, y)
+                seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem4"),
+                    Sub(f)
+                        TypeIn(f, "t3", "چکهای اجاره")
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(4).Value & "") = "123456").Cells(0)
+                        g.BeginEdit(False)
+                        CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                        g.NotifyCurrentCellDirty(True)
+                        g.EndEdit()
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim doc = Query("select h.sanad, d.IdKh from daryaft1kh h join daryaft2 d on d.IdKh=h.code_d and d.salmali=h.salmali where h.Noe=0 and h.salmali=@y and h.code_dy='0' and d.sh_chek='123456'", args:={"@y", y})
+                Assert.True(doc.Rows.Count = 1 AndAlso Val(doc.Rows(0)("sanad").ToString()) > 0, String.Join(" / ", seen))
+                Assert.Equal({"9-15-1:400000:0", "9-16-1:0:400000"}, VoucherLines(y, CInt(Val(doc.Rows(0)("sanad").ToString())), "دریافت"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' A cheque of 400,000, number 123456, due on the 15th of next year's first month, typed into a new
+    ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt;
+    ' the year's defaults hold the cheque accounts (off the balance sheet), as the defaults window sets them.
+    Private Function ReceivedCheque(w As Opened, y As Integer) As List(Of String)
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
+        If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+        For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
+            Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = If(CInt(d(1)) <= 2, 1, 2)
+            Account(y, d(0), 9, k, m)
+            Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
+        Next
+        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"),
+            Sub(f)
+                TypeIn(f, "t15", "اجاره")
+                Ctl(Of CheckBox)(f, "ch1").Checked = True
+                TypeIn(f, "t13", "250000")
+                Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                Press(f, "ToolStripMenuItem5")
+                Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, (ThisShamsiYear + 1) & "/01/15"})}
+                    g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                    Typing(g, CStr(cell(1)))
+                Next
+            End Sub)
+    End Function
 
     ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit.
     Private Function VoucherLines(y As Integer, code_s As Integer, kind As String) As String()
