@@ -6687,13 +6687,31 @@ JOIN dbo.daryaft2 AS d ON d.id = n.id_chek AND d.salmali = n.salmali AND d.code_
 GO
 
 -- The cheques received (daryaft2 lines, noe 1) that a cashing or deposit (Form_Kh_Nagd) lists by
--- position: those at the cashbox, code 0 and unticked, with the accounts a deposit books them to from the
--- defaults (pish_farz: debit the cheques at the banks, credit their contra account) and their status now;
--- and those a document (code) holds, ticked, with the accounts, earlier status and line (id_r) it stored
--- and its bank. noe_nomayesh 3: listed for cashing and deposit alike. r_d is the receipt's line.
+-- position: those at the cashbox, code 0 and unticked, with their status now, once per operation with the
+-- pair its voucher books from the defaults (pish_farz): noe_nomayesh 1 cashing (the cashbox pair reversed),
+-- 2 deposit (debit the cheques at the banks, credit their contra account; the deposit reverses the cashbox
+-- pair from the cheque's own accounts); and those a document (code) holds, ticked, noe_nomayesh 3, with the
+-- accounts, earlier status and line (id_r) it stored and its bank. r_d is the receipt's line.
 CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r AS r_d, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
-       d.name_bank AS name_bank_shobe, 0 AS code, 3 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
+       d.name_bank AS name_bank_shobe, 0 AS code, 1 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
+       CAST(NULL AS nvarchar(50)) AS code_h_bankr, CAST(NULL AS nvarchar(200)) AS name_h_bankr, 0 AS code_g_bankr, 0 AS code_k_bankr, 0 AS code_m_bankr, 0 AS code_t_bankr, 0 AS code_t2_bankr,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
+       CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas,
+       0 AS code_g_daramad_r, 0 AS code_k_daramad_r, 0 AS code_m_daramad_r, 0 AS code_t_daramad_r, 0 AS code_t2_daramad_r
+FROM dbo.daryaft2 AS d
+LEFT JOIN dbo.pish_farz AS b ON b.salmali = d.salmali AND b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b AND b.code_da = d.code_da AND b.code_dy = d.code_dy
+     AND b.name_h IN (N'طرف اسناد دریافتنی نزد صندوق', N'طرف اسناد دريافتني نزد صندوق')
+LEFT JOIN dbo.pish_farz AS c ON c.salmali = d.salmali AND c.code_a = d.code_a AND c.code_sh = d.code_sh AND c.code_b = d.code_b AND c.code_da = d.code_da AND c.code_dy = d.code_dy
+     AND c.name_h IN (N'اسناد دریافتنی نزد صندوق', N'اسناد دريافتني نزد صندوق')
+LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = d.salmali AND hb.code_g = b.code_g AND hb.code_k = b.code_k AND hb.code_m = b.code_m AND hb.code_t = b.code_t AND hb.code_t2 = b.code_t2 AND hb.code_dy = d.code_dy
+LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = d.salmali AND hc.code_g = c.code_g AND hc.code_k = c.code_k AND hc.code_m = c.code_m AND hc.code_t = c.code_t AND hc.code_t2 = c.code_t2 AND hc.code_dy = d.code_dy
+WHERE d.noe = 1 AND d.vaziat IN ('nazdesandog', 'bargashti', 'nazdesandogbargashti')
+UNION ALL
+SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r AS r_d, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
+       d.name_bank AS name_bank_shobe, 0 AS code, 2 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
        CAST(NULL AS nvarchar(50)) AS code_h_bankr, CAST(NULL AS nvarchar(200)) AS name_h_bankr, 0 AS code_g_bankr, 0 AS code_k_bankr, 0 AS code_m_bankr, 0 AS code_t_bankr, 0 AS code_t2_bankr,
        b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
        c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,

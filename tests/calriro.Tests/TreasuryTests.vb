@@ -117,6 +117,38 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' Cashing (نقد) takes the cheques due by today: the one ticked leaves the cashbox, its cashbox pair
+    ' reversed in the voucher, and is cashed.
+    <Fact>
+    Public Sub DueChequeIsCashed()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01")
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Assert.Equal("nageshode", Query("select vaziat from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y}).Rows(0)(0).ToString())
+                Dim code_s = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal({"9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(code_s.Rows(0)(0)), "نقد چک"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' "اسناد سررسید نشده" lists a received cheque at the cashbox that falls due after the document's
     ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque; Save books it:
     ' debit the cheques at the cashbox, credit their contra account.
@@ -151,10 +183,10 @@ Public Class TreasuryTests
         End Try
     End Sub
 
-    ' A cheque of 400,000, number 123456, due on the 15th of next year's first month, typed into a new
+    ' A cheque of 400,000, number 123456, due on the 15th of next year's first month (or due), typed into a new
     ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt;
     ' the year's defaults hold the cheque accounts (off the balance sheet), as the defaults window sets them.
-    Private Function ReceivedCheque(w As Opened, y As Integer) As List(Of String)
+    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing) As List(Of String)
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
         For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
@@ -170,7 +202,7 @@ Public Class TreasuryTests
                 Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
                 Press(f, "ToolStripMenuItem5")
                 Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, (ThisShamsiYear + 1) & "/01/15"})}
+                For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, If(due, (ThisShamsiYear + 1) & "/01/15")})}
                     g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
                     Typing(g, CStr(cell(1)))
                 Next
