@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 ' handlers and the filter and voucher forms call but no file held. The grid lists received
 ' cheques (daryaft_show_kol): 0 r, 1 type, 2 amount, 3 number, 4 due date, 5 account no.,
 ' 6 bank branch, 7 ticked (in this document), 24-30 debit and 31-37 credit account, 38 id,
-' 39-44 account names; c1 0 lists the returnable cheques, 1 only this document's.
+' 39-44 account names, 45 the status before this document (the voucher's hogogi/bargashti cases); c1 0 lists the returnable cheques, 1 only this document's.
 Partial Public Class Form_Kh_Odat
     Inherits System.Windows.Forms.Form
 
@@ -22,7 +22,7 @@ Partial Public Class Form_Kh_Odat
     ''' Reloads the cheque list of document t1 (see the file head) and shows the ticked total in t5.
     ''' </summary>
     Public Sub db_show()
-        Const cols As String = " r, noe_chekA as noe_chek, mablag_chek, sh_chek, date_chek, sh_jari, name_bank_shobe, cast(case when id in (select id_chek from odat_chek_dayafti2 where code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy) then 1 else 0 end as bit) as En, code_h_daramad_r, code_h_h_a, code_h_zv_h_a, code_h_t_a, code_h_zv_t_a, shomare_parvand, saheb_chek, code_g_daramad_r, code_k_daramad_r, code_m_daramad_r, code_t_daramad_r, code_t2_daramad_r, code_gv_daramad_r, code_zv_daramad_r, vaziat, vaziat_farsi, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a, code_g_h_a, code_k_h_a, code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, id, name_h_t_a, name_h_zv_t_a, name_h_h_a, name_h_zv_h_a, name_h_daramad_r, code_h_daramad_r as code_h_d FROM daryaft_show_kol where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+        Const cols As String = " r, noe_chekA as noe_chek, mablag_chek, sh_chek, date_chek, sh_jari, name_bank_shobe, cast(case when id in (select id_chek from odat_chek_dayafti2 where code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy) then 1 else 0 end as bit) as En, code_h_daramad_r, code_h_h_a, code_h_zv_h_a, code_h_t_a, code_h_zv_t_a, shomare_parvand, saheb_chek, code_g_daramad_r, code_k_daramad_r, code_m_daramad_r, code_t_daramad_r, code_t2_daramad_r, code_gv_daramad_r, code_zv_daramad_r, vaziat, vaziat_farsi, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a, code_g_h_a, code_k_h_a, code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, id, name_h_t_a, name_h_zv_t_a, name_h_h_a, name_h_zv_h_a, name_h_daramad_r, code_h_daramad_r as code_h_d, isnull((select top(1) vaziatgabi from odat_chek_dayafti2 where id_chek=id and code=@code and salmali=@salmali), vaziat) as vaziatgabi FROM daryaft_show_kol where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
         Dim cmd As New SqlCommand("", ClsFunction.setcon())
         AddOdatKeys(cmd)
         Dim mine As String = " and id in (select id_chek from odat_chek_dayafti2 where code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy)"
@@ -56,7 +56,15 @@ Partial Public Class Form_Kh_Odat
         Try
             Dim row As DataGridViewRow = DataGridView1.CurrentRow
             If row Is Nothing OrElse Val(t3.Text) <> 0 Then Exit Sub
-            If Trim(t1.Text) = "" Then t1.Text = max_code()
+            Dim id As Integer = CInt(Val(row.Cells(38).Value & ""))
+            Dim ticked As Boolean = Not IsDBNull(row.Cells(7).Value) AndAlso CBool(row.Cells(7).Value)
+            Dim acc(13) As Double
+            For i As Integer = 0 To 13
+                acc(i) = Val(row.Cells(24 + i).Value & "")
+            Next
+            ' A new document's number reloads the list (t1_TextChanged), which loses the row: its cheque is kept above.
+            Dim made As Boolean = Trim(t1.Text) = ""
+            If made Then t1.Text = max_code()
             Dim cmd As New SqlCommand("select count(*) from odat_chek_dayafti1 where code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
             AddOdatKeys(cmd)
             cmd.Parameters.AddWithValue("@date", Trim(t2.Text))
@@ -64,14 +72,12 @@ Partial Public Class Form_Kh_Odat
                 cmd.CommandText = "insert into odat_chek_dayafti1(salmali, code, date, code_a, code_sh, code_b, code_da, code_dy) values(@salmali, @code, @date, @code_a, @code_sh, @code_b, @code_da, @code_dy)"
                 cmd.ExecuteNonQuery()
             End If
-            Dim id As Integer = CInt(Val(row.Cells(38).Value & ""))
             cmd.Parameters.AddWithValue("@id", id)
-            Dim ticked As Boolean = Not IsDBNull(row.Cells(7).Value) AndAlso CBool(row.Cells(7).Value)
             If ticked Then
                 cmd.CommandText = "insert into odat_chek_dayafti2(salmali, id_chek, code, code_a, code_sh, code_b, code_da, code_dy, code_g_bad, code_k_bad, code_m_bad, code_t_bad, code_t2_bad, code_gv_bad, code_zv_bad, code_g_bas, code_k_bas, code_m_bas, code_t_bas, code_t2_bas, code_gv_bas, code_zv_bas, vaziatgabi, vaziat_farsi) select @salmali, @id, @code, @code_a, @code_sh, @code_b, @code_da, @code_dy, @b0, @b1, @b2, @b3, @b4, @b5, @b6, @s0, @s1, @s2, @s3, @s4, @s5, @s6, vaziat, vaziat_farsi from daryaft2 where id=@id"
                 For i As Integer = 0 To 6
-                    cmd.Parameters.AddWithValue("@b" & i, Val(row.Cells(24 + i).Value & ""))
-                    cmd.Parameters.AddWithValue("@s" & i, Val(row.Cells(31 + i).Value & ""))
+                    cmd.Parameters.AddWithValue("@b" & i, acc(i))
+                    cmd.Parameters.AddWithValue("@s" & i, acc(7 + i))
                 Next
                 cmd.ExecuteNonQuery()
                 cmd.CommandText = "update daryaft2 set vaziat='odati', vaziat_farsi=N'عودت شده' where id=@id"
@@ -82,6 +88,7 @@ Partial Public Class Form_Kh_Odat
                 cmd.CommandText = "delete from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
                 cmd.ExecuteNonQuery()
             End If
+            If made Then db_show() : Exit Sub
             Dim total As Double = 0
             For Each r As DataGridViewRow In DataGridView1.Rows
                 If Not IsDBNull(r.Cells(7).Value) AndAlso r.Cells(7).Value IsNot Nothing AndAlso CBool(r.Cells(7).Value) Then total += Val(r.Cells(2).Value & "")

@@ -13,7 +13,6 @@ Imports excel = Microsoft.Office.Interop.Excel
 
 Imports System.Data.OleDb
 Imports Janus.Data
-Imports Fensaro
 
 
 Partial Public Class Form_sabt_sanada

@@ -149,6 +149,38 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' Returning (عودت) a cheque at the cashbox to its payer: ticked in the returnable cheques, it is
+    ' returned and Save reverses its cashbox pair.
+    <Fact>
+    Public Sub ChequeAtTheCashboxIsReturned()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from odat_chek_dayafti1 where salmali=@y and code_dy='0'; delete from odat_chek_dayafti2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Dim seen = ReceivedCheque(w, y)
+                seen.AddRange(ClickThrough(w.Item("عودتاسناددریافتیToolStripMenuItem"),
+                    Sub(f)
+                        TypeIn(f, "t4", "عودت به پرداخت کننده")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(3).Value & "") = "123456").Cells(7)
+                        g.BeginEdit(False)
+                        CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                        g.NotifyCurrentCellDirty(True)
+                        g.EndEdit()
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Assert.Equal("odati", Query("select vaziat from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y}).Rows(0)(0).ToString())
+                Dim code_s = Query("select code_s from odat_chek_dayafti1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal({"9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "عودت چک"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' "اسناد سررسید نشده" lists a received cheque at the cashbox that falls due after the document's
     ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque; Save books it:
     ' debit the cheques at the cashbox, credit their contra account.
