@@ -215,18 +215,122 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' Cashing a due cheque whose income share is booked: the document's bank (t4) is 111002001, but
+    ' F1 in the ticked cheque's bank column opens its bank lines (Form_entakhab_hasab_bank), where F1
+    ' picks 111002002; the cheque is then at that bank and the voucher debits it with the share.
+    <Fact>
+    Public Sub ChequeCashedAtTheBankPickedForItIsDebitedThere()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim gd As Integer = modPublic.CodeGDaramad
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "بانک ملت", 1, 11, 2, 2)
+                Account(y, "اجاره", gd, 1, 2)
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", gd & "01002")
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456")
+                        g.CurrentCell = row.Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        g.CurrentCell = row.Cells(6)
+                        Key(g, Keys.F1)
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(b)
+                        Dim lines = Ctl(Of DataGridView)(b, "DataGridView1")
+                        lines.CurrentCell = lines.Rows(0).Cells(0)
+                        Key(lines, Keys.F1)
+                    End Sub,
+                    Sub(p) Picking(p, "111002002"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim cheque = Query("select vaziat, code_t_bank from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y})
+                Assert.True(cheque.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal("nageshode:2", String.Join(":", cheque.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim())))
+                Dim code_s = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1, String.Join(" / ", seen))
+                Dim banks = Query("select code_t, mab_bad from sanad2 where salmali=@y and code_s=@s and code_g=1 and code_k=11 and code_dy='0'", args:={"@y", y, "@s", CInt(code_s.Rows(0)(0))})
+                Assert.Equal({"2:400000"}, banks.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & ":" & CDec(r(1)).ToString("0")).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The collection window (وصول و برگشتی) lists a cheque deposited at bank 111002001; its filter
+    ' (F3's دیالوگ, Form_Kh_Vosol_Filter) on the bank picked with F1 keeps it for that bank and
+    ' drops it for another (111002002).
+    <Fact>
+    Public Sub CollectionListIsFilteredByTheChequesBank()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from vosol_bargashti1 where salmali=@y and code_dy='0'; delete from vosol_bargashti2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "بانک ملت", 1, 11, 2, 2)
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01")
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim listed As New List(Of Integer)
+                seen.AddRange(ClickThrough(w.Item("وصولوبرگشتیاسناددریافتیToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim count = Function() g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Trim(r.Cells(2).Value & "") = "123456")
+                        listed.Add(count())
+                        Press(f, "ToolStripButton4")
+                        listed.Add(count())
+                        Press(f, "ToolStripButton4")
+                        listed.Add(count())
+                    End Sub,
+                    AddressOf FilteringByBank, Sub(p) Picking(p, "111002002"),
+                    AddressOf FilteringByBank, Sub(p) Picking(p, "111002001")))
+                Assert.True(listed.Count = 3, String.Join(" / ", seen))
+                Assert.Equal({1, 0, 1}, listed.ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The collection filter: the bank picked with F1 in t9 (the next step) is both ends of its range; Show.
+    Private Sub FilteringByBank(filter As Form)
+        Key(Ctl(Of Control)(filter, "t9"), Keys.F1)
+        Assert.Equal(Ctl(Of Control)(filter, "t9").Text, Ctl(Of Control)(filter, "t11").Text)
+        Press(filter, "ToolStripButton1")
+    End Sub
+
     ' A cheque of 400,000, number 123456, due on the 15th of next year's first month (or due), typed into a new
-    ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt;
+    ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt, with
+    ' its income account picked (F1) when one is given;
     ' the year's defaults hold the cheque accounts (off the balance sheet), as the defaults window sets them.
-    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing) As List(Of String)
-        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
+    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional income As String = Nothing) As List(Of String)
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
         For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
             Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = If(CInt(d(1)) <= 2, 1, 2)
             Account(y, d(0), 9, k, m)
             Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
         Next
-        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"),
+        Dim steps As New List(Of Action(Of Form)) From {
             Sub(f)
                 TypeIn(f, "t15", "اجاره")
                 Ctl(Of CheckBox)(f, "ch1").Checked = True
@@ -238,7 +342,11 @@ Public Class TreasuryTests
                     g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
                     Typing(g, CStr(cell(1)))
                 Next
-            End Sub)
+                ' The income account (F1 in column 7) makes the cheque's income share.
+                If income IsNot Nothing Then g.CurrentCell = g.Rows(0).Cells(7) : Key(g, Keys.F1)
+            End Sub}
+        If income IsNot Nothing Then steps.Add(Sub(p) Picking(p, income))
+        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"), steps.ToArray())
     End Function
 
     ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit.
