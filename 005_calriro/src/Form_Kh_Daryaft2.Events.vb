@@ -54,7 +54,8 @@ Partial Public Class Form_Kh_Daryaft2
     ''' F1 in the cheque grid, as in the grids of Form_Kh_Pardakht1 and Form_Kh_Aval_Bank_Bargashti_Sandog1:
     ''' the bank and branch (column 6, Form_Tarif_Bank's list, into cell 32) or the income account
     ''' (column 7, Form_entakhab_hasab_asli noe 3, into cells 13 to 17), whose share of the cheque is
-    ''' then kept as a typed account code is (test_code_hasab_1); not once the receipt has its voucher.
+    ''' then kept as a typed account code is (test_code_hasab_1), or the off-balance account's related
+    ''' party (column 9); not once the receipt has its voucher.
     ''' </summary>
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyCode <> Keys.F1 OrElse DataGridView1.CurrentCell Is Nothing OrElse Val(t4.Text) <> 0 Then Exit Sub
@@ -70,6 +71,13 @@ Partial Public Class Form_Kh_Daryaft2
             Form_entakhab_hasab_asli.ShowDialog()
             Form_entakhab_hasab_asli.noe = 0
             If Trim(DataGridView1.CurrentRow.Cells(7).Value & "") <> "" Then test_code_hasab_1(True)
+        ElseIf DataGridView1.CurrentCell.ColumnIndex = 9 Then
+            ' The off-balance account's related party, which Save asks for: the parties related
+            ' to the account of cells 18 to 22 (Form_entakhab_hasab_vabaste11, which hands it back).
+            e.Handled = True
+            Form_entakhab_hasab_vabaste11.shart = " and (code_g='" & Val(DataGridView1.CurrentRow.Cells(18).Value & "") & "' and code_k='" & Val(DataGridView1.CurrentRow.Cells(19).Value & "") & "' and  code_m='" & Val(DataGridView1.CurrentRow.Cells(20).Value & "") & "' and  code_t='" & Val(DataGridView1.CurrentRow.Cells(21).Value & "") & "' and code_t2='" & Val(DataGridView1.CurrentRow.Cells(22).Value & "") & "' ) "
+            Form_entakhab_hasab_vabaste11.ShowDialog()
+            Form_entakhab_hasab_vabaste11.shart = ""
         End If
     End Sub
 

@@ -11,6 +11,7 @@ Partial Public Class Form_Tanzimat1
     Private Sub Form_Tanzimat1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Encryptor = New Encrypt
         db_m_show()
+        db_pish_farz_show()
         If Val(Tag & "") = -2 Then TabControl1.SelectedTab = TabItem2
         If Val(Tag & "") = 1 Then TabControl1.SelectedTab = TabItem7
     End Sub
@@ -112,6 +113,25 @@ Partial Public Class Form_Tanzimat1
             End If
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The coding tab (TabItem3): the year's default accounts (pish_farz, by slot r) with their
+    ''' account's code and codes, the cells the account picker's Form_Tanzimat1 branch sets and saves.
+    ''' </summary>
+    Private Sub db_pish_farz_show()
+        DataGridView1.Rows.Clear()
+        For Each r As DataRow In ClsFunction.ParamTable("select r,name_h,code_h,code_g,code_k,code_m,code_t,code_t2 from pish_farz where salmali=@salmali and" & ClsFunction.UnitWhere & "order by r").Rows
+            DataGridView1.Rows.Add(r.ItemArray.Select(Function(v) Trim(v & "")).ToArray())
+        Next
+    End Sub
+
+    ' F1 on a default account opens the account picker, which sets and saves the row's account.
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGridView1.KeyDown
+        If e.KeyCode <> Keys.F1 Or DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        e.Handled = True
+        Form_sanad_ha1a.s3 = ""
+        Form_entakhab_hasab_asli.ShowDialog()
     End Sub
 
     Private Sub SetCheck(ByVal box As Object, ByVal r As DataRow, ByVal column As String)

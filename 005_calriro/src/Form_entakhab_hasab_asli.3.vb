@@ -1407,12 +1407,14 @@ Partial Public Class Form_entakhab_hasab_asli
         cmd.Parameters.AddWithValue("@code_t", t_value)
         cmd.Parameters.AddWithValue("@code_t2", t2_value)
         cmd.Parameters.AddWithValue("@r", CDec(Trim(Form_Tanzimat1.DataGridView1.CurrentRow.Cells(0).Value.ToString)))
-        cmd.Parameters.AddWithValue("@salmali", If(CStr(id_salmali), ""))
-        cmd.Parameters.AddWithValue("@code_a", If(code_a, ""))
-        cmd.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
-        cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
-        cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
-        cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+        ' The settings window's year and unit are calriro's (set_data); under Imports Fensaro the
+        ' bare names read Fensaro's, which the accounting session does not fill.
+        cmd.Parameters.AddWithValue("@salmali", If(CStr(set_data.id_salmali), ""))
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
 
         cmd.ExecuteNonQuery()
     End Sub

@@ -364,6 +364,68 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' A receipt of one cheque reaches its voucher: the year's cheque accounts (the default slots
+    ' the fiscal-year window makes with a year, pish_farz r 3 and 4) are chosen in the settings
+    ' window (F1 in its coding tab), the cheque is typed with its bank, income account and the
+    ' off-balance account's related party (F1 in column 9) picked, and Save books the cheque pair.
+    <Fact>
+    Public Sub ChequeReceiptIsSavedInItsVoucher()
+        Dim del As String = "delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'; delete from zirgroh_vabaste where salmali=@y and code_groh=3 and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'"
+        Exec(del, args:={"@y", Year})
+        Exec("insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0')")
+        ' The year's slots of the cheque accounts, as the fiscal-year window makes them with a year
+        ' (Form_salmali.sabt_kSh, r 3 and 4), whose accounts the user chooses.
+        For Each slot In {({3, "اسناد دریافتنی نزد صندوق"}), ({4, "طرف اسناد دریافتنی نزد صندوق"})}
+            Exec("insert into pish_farz (salmali,r,name_h,code_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,'',0,0,0,0,0,'0','0','0','0','0')", args:={"@y", Year, "@r", slot(0), "@n", slot(1)})
+        Next
+        Dim g As Integer = modPublic.CodeGDaramad
+        Account(Year, "اجاره", g, 1, 2)
+        Account(Year, "اسناد دریافتنی نزد صندوق", 9, 15, 1)
+        Account(Year, "طرف اسناد دریافتنی نزد صندوق", 9, 16, 1)
+        ' The related party (person 1 of group 3) of the off-balance account, as the chart keeps it.
+        Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0')", args:={"@y", Year})
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1",
+                               Sub(t)
+                                   CallByName(Ctl(Of Control)(t, "TabControl1"), "SelectedTab", CallType.Let, Member(t, "TabItem3"))
+                                   Dim slots = Ctl(Of DataGridView)(t, "DataGridView1")
+                                   For Each slot In {({"3", "915001"}), ({"4", "916001"})}
+                                       slots.CurrentCell = slots.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value & "" = slot(0)).Cells(1)
+                                       Working(New Action(Sub() Key(slots, Keys.F1)), "Form_entakhab_hasab_asli", Sub(p) AccountingWindow.Picking(p, slot(1)))
+                                   Next
+                               End Sub)
+            seen.AddRange(Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t2", set_data.date_roze)
+                                   TypeIn(f, "t15", "اجاره")
+                                   Click(Item(f, "ToolStripMenuItem5"))
+                                   Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+                                   For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, set_data.date_roze}), ({5, "7788"})}
+                                       grid.CurrentCell = grid.Rows(0).Cells(CInt(cell(0)))
+                                       Typing(grid, CStr(cell(1)))
+                                   Next
+                                   grid.CurrentCell = grid.Rows(0).Cells(6)
+                                   Working(New Action(Sub() Key(grid, Keys.F1)), "Form_Tarif_Bank", Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91"))
+                                   grid.CurrentCell = grid.Rows(0).Cells(7)
+                                   Working(New Action(Sub() Key(grid, Keys.F1)), "Form_entakhab_hasab_asli", Sub(p) AccountingWindow.Picking(p, g & "01002"))
+                                   grid.CurrentCell = grid.Rows(0).Cells(9)
+                                   Working(New Action(Sub() Key(grid, Keys.F1)), "Form_entakhab_hasab_vabaste11", Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1"))
+                                   seen.AddRange(Working(New Action(Sub() Click(Item(f, "SaveToolStripButton"))), "Form_sabt_sanad_d",
+                                                         Sub(v) Click(Item(v, "NewToolStripButton"))))
+                               End Sub))
+            Dim sanad = Query("select sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+            Assert.True(sanad.Rows.Count = 1 AndAlso Val(sanad.Rows(0)(0) & "") > 0, String.Join(" / ", seen))
+            Dim lines = Query("select code_g, code_k, code_m, code_goroh, code_zirgoroh, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and code_dy='0' and mab_bad + mab_bas > 0 order by r", args:={"@y", Year, "@s", Val(sanad.Rows(0)(0) & "")})
+            Assert.Equal({"9-15-1-3-1:400000:0", "9-16-1-0-0:0:400000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Take(5)) & ":" & CDec(r(5)).ToString("0") & ":" & CDec(r(6)).ToString("0")).ToArray())
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+            Exec(del, args:={"@y", Year})
+        End Try
+    End Sub
+
     ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
     Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
