@@ -9,8 +9,9 @@ Imports Miritor
 ' ButtonX4_Click, the village-council edition), the council the user then picks in the payroll's
 ' council picker (set_data.Lode), and a driver that works the payroll's windows as a person does.
 Partial Public Class PayrollTests
-    ' The council (dehyari) every test works in, registered once per run.
-    Const Scope As String = "t-miritor"
+    ' The council (dehyari) every test works in, registered once per run; its code is digits, as
+    ' the coding gives them (the calculation compares code_dy with a number, code_dy=-1000).
+    Const Scope As String = "7007"
     Const CouncilName As String = "دهیاری آزمون"
 
     ' Today's Shamsi year: the payroll window takes the fiscal year that starts in it.
@@ -37,6 +38,8 @@ Partial Public Class PayrollTests
         Miritor.set_data.name_karbar = "مدیر"
         Miritor.set_data.name_shercat = "شرکت آزمون"
         Miritor.set_data.date_system = Year & "/01/01"
+        Dim today As New PersianCalendar()
+        Miritor.set_data.date_roze = String.Format("{0}/{1:00}/{2:00}", today.GetYear(Date.Now), today.GetMonth(Date.Now), today.GetDayOfMonth(Date.Now))
         Miritor.set_data.sal_system = Year
         Miritor.set_data.mah_system = 1
         Miritor.set_data.code_karbar = 100
