@@ -216,7 +216,8 @@ Public Class F1_Frm_Av_persnel_motabar_vam
     Protected Overrides Sub Choose(ByVal code As String, ByVal name As String)
         Select Case frm_name
             Case "vam"
-                D_Frm_Av_Vam_Fardi.t4.Text = code
+                D_Frm_Av_Vam_Fardi.t4.Tag = code
+                D_Frm_Av_Vam_Fardi.t4.Text = name
             Case "morakhasi"
                 D_Frm_Av_Morakhasi_Mojavez.TextBox6.Text = code
         End Select
