@@ -3270,17 +3270,19 @@ CREATE TABLE [dbo].[p_M_Mamoriyat] (
 GO
 
 CREATE TABLE [dbo].[p_M_Mohasebe_Eydi] (
-    [KhalasPay] numeric(18, 0) NULL,
+    -- The Eid calculation bulk-copies its rows by column order (F_Frm_Ev_Etelaate_Eide
+    -- ToolStripButton3_Click), so they stand in the order it builds them.
     [id] int NULL,
-    [code_dy] nvarchar(50) NULL,
-    [code_da] char(10) NULL,
     [code_p] nvarchar(20) NULL,
     [Karkard] nvarchar(50) NULL,
     [mablag] numeric(18, 0) NULL,
     [Maliayat] numeric(18, 0) NULL,
+    [KhalasPay] numeric(18, 0) NULL,
     [code_a] char(10) NULL,
     [code_sh] char(10) NULL,
-    [code_b] char(10) NULL
+    [code_b] char(10) NULL,
+    [code_da] char(10) NULL,
+    [code_dy] nvarchar(50) NULL
 )
 GO
 
