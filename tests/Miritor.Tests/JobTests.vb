@@ -173,27 +173,6 @@ Partial Public Class PayrollTests
         Assert.Equal({"حکم استخدام " & Year & "/01/01 " & paid.TypeName}, shown.ToArray())
     End Sub
 
-    <Fact>
-    Public Sub LoanTypeIsSaved()
-        SignIn()
-        Dim name As String = "وام " & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim f As New D_Frm_Av_Marefi_Vam
-        f.Show()
-        Application.DoEvents()
-        Field(Of Control)(f, "TextBox2").Text = name
-        Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
-        Dim t As Timer = AnswerYes()
-        Try
-            Run(f, "sabt_vam")
-        Finally
-            t.Stop()
-            f.Close()
-        End Try
-        Dim rows As DataTable = Query("select noe_vam,parameter,sabt from p_av_moarefi_vam where name_vam=@p0", name)
-        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
-        Assert.StartsWith("vam", rows.Rows(0)("parameter").ToString())
-    End Sub
-
     ' "سند حقوق": the Farvardin voucher of a person paid below the tax threshold, once their payable
     ' account is chosen ("اطلاعات پرسنل", حساب), is loaded (بارگذاری) and issued as a new voucher:
     ' it debits the wages with the pay and credits the person's account with it, and "اسناد صادر

@@ -10,7 +10,7 @@ Imports Miritor
 ' council picker (set_data.Lode), and a driver that works the payroll's windows as a person does.
 Partial Public Class PayrollTests
     ' The council (dehyari) every test works in, registered once per run; a code of digits, as the
-    ' country's coding gives it (the calculation's SQL compares code_dy with a number).
+    ' country's coding gives it.
     Const Scope As String = "9901"
     Const CouncilName As String = "دهیاری آزمون"
 
@@ -38,6 +38,8 @@ Partial Public Class PayrollTests
         Miritor.set_data.name_karbar = "مدیر"
         Miritor.set_data.name_shercat = "شرکت آزمون"
         Miritor.set_data.date_system = Year & "/01/01"
+        Dim today As New PersianCalendar()
+        Miritor.set_data.date_roze = String.Format("{0}/{1:00}/{2:00}", today.GetYear(Date.Now), today.GetMonth(Date.Now), today.GetDayOfMonth(Date.Now))
         Miritor.set_data.sal_system = Year
         Miritor.set_data.mah_system = 1
         Miritor.set_data.code_karbar = 100
