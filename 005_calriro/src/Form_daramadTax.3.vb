@@ -277,6 +277,7 @@ Partial Public Class Form_DaramadTax
 
         ' sabt2 runs before the zero checks and sabt1 after them. A zero quantity or price
         ' therefore warns but does not stop either call.
+        Form_sorataglam2.LinePlace(DataGridView1.CurrentRow, TIdBank.Text, g1, k1, m1, t1, t2)
         sabt2()
 
         m = DataGridView1.CurrentCell.RowIndex

@@ -49,6 +49,7 @@ Partial Public Class Form_sorataglam2
         If Val(t4.Text) > 0 Then Exit Sub
         If e.ColumnIndex = 2 Then LineAccount()
         LineAmounts()
+        LinePlace(DataGridView1.CurrentRow, TIdBank.Text, g1, k1, m1, t1, t2)
         sabt2()
         sabt1()
     End Sub
@@ -77,6 +78,18 @@ Partial Public Class Form_sorataglam2
         End If
         For c As Integer = 0 To 4
             row.Cells(14 + c).Value = Val(dt.Rows(0)(c).ToString)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A line without a place of payment (receipt) of its own takes the sheet's, picked with F1 in
+    ''' TIdBank (code in cell 22, levels in 26..30), where the sheet's voucher reads it (code_hp, code_gP..).
+    ''' </summary>
+    Friend Shared Sub LinePlace(ByVal row As DataGridViewRow, ByVal code_h As String, ByVal ParamArray codes() As Integer)
+        If Val(row.Cells(26).Value & "") <> 0 Then Exit Sub
+        row.Cells(22).Value = Trim(code_h)
+        For c As Integer = 0 To 4
+            row.Cells(26 + c).Value = codes(c)
         Next
     End Sub
 

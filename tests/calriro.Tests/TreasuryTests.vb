@@ -357,6 +357,7 @@ Public Class TreasuryTests
     ' The taxpayer terminal's sheet (ثبت درآمد پایانه مودیان): a new sheet with its place of receipt
     ' picked by F1 and its description is written when Enter is pressed in the description; its
     ' first line then shows, and the account code, quantity and unit price typed into it are saved.
+    ' Save posts it to a new voucher: debit the place of receipt, credit the line's account.
     <Fact>
     Public Sub TaxpayerSheetIsWrittenWithItsPlaceOfReceiptAndLine()
         Using w = AccountingWindow.Open()
@@ -373,17 +374,22 @@ Public Class TreasuryTests
                     TypeIn(f, "TextBox3", "فروش آب")
                     Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
                     SheetLine(Ctl(Of DataGridView)(f, "DataGridView1"), "402007", "3", "120000")
+                    Press(f, "SaveToolStripButton")
                 End Sub,
-                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"))
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"),
+                Sub(v) Press(v, "NewToolStripButton"))
             Dim head = Query("select date_s,sharh,code_g,code_m,noe_kala from DaramadTax1 where salmali=@y and code_dy='0'", args:={"@y", y})
             Assert.True(head.Rows.Count = 1, String.Join(" / ", seen))
             Assert.Equal({set_data.date_roze, "فروش آب", "1", "3", "فروش بدون اطلاعات خریدار"}, head.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
             Assert.Equal({"402007:4:2:7:3:120000:360000"}, SavedLines("DaramadTax2", y))
+            Dim code_s = Query("select IdSanad from DaramadTax1 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Assert.Equal({"1-1-3:360000:0", "4-2-7:0:360000"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "درآمد پایانه"))
         End Using
     End Sub
     ' An itemised procurement sheet (صورت ریز اقلام) gets its place of payment from the F1 picker and is
     ' written when Enter is pressed in its description; the line typed into it takes its account
-    ' and amount.
+    ' and amount. Its ticked line is posted by Save to a new voucher: debit the line's account,
+    ' credit the place of payment.
     <Fact>
     Public Sub ProcurementSheetIsWrittenWithItsPlaceOfPaymentAndLine()
         Using w = AccountingWindow.Open()
@@ -397,13 +403,23 @@ Public Class TreasuryTests
                     Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
                     TypeIn(f, "TextBox3", "خرید لوازم التحریر")
                     Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
-                    SheetLine(Ctl(Of DataGridView)(f, "DataGridView1"), "803009", "4", "25000")
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    SheetLine(g, "803009", "4", "25000")
+                    g.CurrentCell = g.Rows(0).Cells(1)
+                    g.BeginEdit(False)
+                    CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                    g.NotifyCurrentCellDirty(True)
+                    g.EndEdit()
+                    Press(f, "SaveToolStripButton")
                 End Sub,
-                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "4"))
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "4"),
+                Sub(v) Press(v, "NewToolStripButton"))
             Dim head = Query("select sharh,code_g,code_m from SoratAglam1 where salmali=@y and code_dy='0'", args:={"@y", y})
             Assert.True(head.Rows.Count = 1, String.Join(" / ", seen))
             Assert.Equal({"خرید لوازم التحریر", "1", "4"}, head.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
             Assert.Equal({"803009:8:3:9:4:25000:100000"}, SavedLines("SoratAglam2", y))
+            Dim code_s = Query("select IdSanad from SoratAglam1 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Assert.Equal({"8-3-9:100000:0", "1-1-4:0:100000"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "صورت اقلام"))
         End Using
     End Sub
 
