@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports Fensaro.set_data
 Imports System.IO.StringReader
 Imports System.Drawing.Printing
 Imports VB = Microsoft.VisualBasic

@@ -1,7 +1,6 @@
 Option Compare Text
 
 Imports System.Data.SqlClient
-Imports Fensaro
 
 Partial Public Class Form_sabt_sanada
     Inherits System.Windows.Forms.Form
