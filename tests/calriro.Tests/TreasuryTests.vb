@@ -311,6 +311,57 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' A complete cheque deposited at bank 111002001 is collected (وصول, r1), bounced (برگشت, r2) or
+    ' returned to the cashbox (r3) in the collection window: loaded, ticked with Space and saved.
+    ' Collected, its voucher debits the bank, credits its income and reverses its pair of cheques at
+    ' the banks; bounced or returned, it books the pair of bounced cheques or of cheques at the cashbox
+    ' (the defaults) and reverses the pair at the banks.
+    <Theory>
+    <InlineData("r1", "vosokshode", "1-11-2:400000:0|{0}-1-2:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
+    <InlineData("r2", "bargashti", "9-15-3:400000:0|9-16-3:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
+    <InlineData("r3", "nazdesandogbargashti", "9-15-1:400000:0|9-16-1:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
+    Public Sub DepositedChequeIsCollectedBouncedOrReturned(operation As String, state As String, lines As String)
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim gd As Integer = modPublic.CodeGDaramad
+                Exec("delete from vosol_bargashti1 where salmali=@y and code_dy='0'; delete from vosol_bargashti2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "اجاره", gd, 1, 2)
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", gd & "01002", True)
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                seen.AddRange(ClickThrough(w.Item("وصولوبرگشتیاسناددریافتیToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, operation).Checked = True
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(6)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Assert.True(Query("select * from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456' and vaziat=@v", args:={"@y", y, "@v", state}).Rows.Count = 1, String.Join(" / ", seen))
+                Dim code_s = Query("select code_s from vosol_bargashti1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1 AndAlso Val(code_s.Rows(0)(0) & "") > 0, String.Join(" / ", seen))
+                Assert.Equal(String.Format(lines, gd).Split("|"c), VoucherLines(y, CInt(code_s.Rows(0)(0)), "وصول چک"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' The collection filter: the bank picked with F1 in t9 (the next step) is both ends of its range; Show.
     Private Sub FilteringByBank(filter As Form)
         Key(Ctl(Of Control)(filter, "t9"), Keys.F1)
@@ -322,14 +373,18 @@ Public Class TreasuryTests
     ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt, with
     ' its income account picked (F1) when one is given;
     ' the year's defaults hold the cheque accounts (off the balance sheet), as the defaults window sets them.
-    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional income As String = Nothing) As List(Of String)
+    ' A complete cheque also gets its account number (column 5), its bank branch (F1 in column 6) and
+    ' the related party of its account (F1 in column 9), which collection and bounce require.
+    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional income As String = Nothing, Optional complete As Boolean = False) As List(Of String)
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
-        For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"})}
-            Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = If(CInt(d(1)) <= 2, 1, 2)
+        For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"}), ({"اسناد دریافتنی برگشتی", "5"}), ({"طرف اسناد دریافتنی برگشتی", "6"})}
+            Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = (CInt(d(1)) + 1) \ 2
             Account(y, d(0), 9, k, m)
             Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
         Next
+        ' The bank and branch (the banks window's tables) and the related party of the cheques account, as the chart keeps it.
+        If complete Then Exec("delete from zirgroh_vabaste where salmali=@y and code_groh=3 and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh=3 and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0')", args:={"@y", y})
         Dim steps As New List(Of Action(Of Form)) From {
             Sub(f)
                 TypeIn(f, "t15", "اجاره")
@@ -342,10 +397,14 @@ Public Class TreasuryTests
                     g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
                     Typing(g, CStr(cell(1)))
                 Next
+                If complete Then g.CurrentCell = g.Rows(0).Cells(5) : Typing(g, "7788") : g.CurrentCell = g.Rows(0).Cells(6) : Key(g, Keys.F1)
                 ' The income account (F1 in column 7) makes the cheque's income share.
                 If income IsNot Nothing Then g.CurrentCell = g.Rows(0).Cells(7) : Key(g, Keys.F1)
+                If complete Then g.CurrentCell = g.Rows(0).Cells(9) : Key(g, Keys.F1)
             End Sub}
+        If complete Then steps.Add(Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91"))
         If income IsNot Nothing Then steps.Add(Sub(p) Picking(p, income))
+        If complete Then steps.Add(Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1"))
         Return ClickThrough(w.Item("دریافتToolStripMenuItem1"), steps.ToArray())
     End Function
 
