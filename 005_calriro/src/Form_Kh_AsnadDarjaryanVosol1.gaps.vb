@@ -3,6 +3,7 @@ Imports System.Data.SqlClient
 ' Handlers of Form_Kh_AsnadDarjaryanVosol1 (cheques sent to the bank for collection, daryaft1kh Noe 1) that its key handler calls but no file held:
 ' Save posts the document through Form_sabt_sanada, as the other treasury forms do; ToolStripButton3
 ' takes the posting back as b_sabt does on Form_Kh_Pardakht1; ToolStripButton1 deletes as on Form_Kh_AsnadNekol; ButtonX1 loads the list as on Form_Kh_AsnadVosola.
+' Form_Kh_AsnadSarrsidShodeh1 inherits this window and overrides the members marked Overridable here and in Form_Kh_AsnadDarjaryanVosol1.vb.
 Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     Inherits System.Windows.Forms.Form
 
@@ -34,7 +35,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     ''' در جریان وصول) leave voucher t4 and the header forgets the voucher. A voucher already made
     ''' permanent (sabt_m) must be taken back on the voucher itself first.
     ''' </summary>
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+    Protected Overridable Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         If ToolStripButton3.Enabled = False Then Exit Sub
         If Val(t4.Text) = 0 Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBoxX1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -64,7 +65,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         DgShowKoli()
     End Sub
 
-    Private Sub AddKhKeys(ByVal cmd As SqlCommand)
+    Protected Sub AddKhKeys(ByVal cmd As SqlCommand)
         cmd.Parameters.AddWithValue("@code_s", Val(t4.Text))
         cmd.Parameters.AddWithValue("@salmali", CStr(set_data.id_salmali))
         cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
@@ -75,7 +76,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     End Sub
 
     ''' <summary>True once the fiscal year's books are closed (a noe 1 or 2 voucher exists).</summary>
-    Private Function KhBooksClosed() As Boolean
+    Protected Function KhBooksClosed() As Boolean
         Dim cmd As New SqlCommand("select count(*) from sanad where (noe='1' or noe='2') and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
         AddKhKeys(cmd)
         Return Val(cmd.ExecuteScalar().ToString) > 0
@@ -85,7 +86,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     ''' Deletes document TextBoxX1 (header in daryaft1kh, Noe 1) after the user agrees and
     ''' releases its cheques (IdDa = 0); refused once the document has a voucher (t4).
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Protected Overridable Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         If ToolStripButton1.Enabled = False Then Exit Sub
         If Trim(t4.Text) <> "" And Val(t4.Text) <> 0 Then
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBoxX1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -112,7 +113,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     ''' no collection, cashing or dishonour document holds, due by the date in TextBoxX2, unticked,
     ''' and the cheques of document TextBoxX1, ticked. A posted document (t4) lists only its own.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
+    Protected Overridable Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Const cols As String = " r, noe_chekA as noe_chek, mablag_chek, sh_chek, date_chek, sh_jari, name_bank_shobe, code_h_daramad_r, code_h_h_a, code_h_zv_h_a, code_h_t_a, code_h_zv_t_a, shomare_parvand, code_g_daramad_r, code_k_daramad_r, code_m_daramad_r, code_t_daramad_r, code_t2_daramad_r, code_g_h_a, code_k_h_a, code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a, code_bank_shobe, id, saheb_chek, code_gv_daramad, code_zv_daramad, name_h_daramad_r, SharhChek FROM daryaft_show_kol where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy='0' "
         Dim cmd As New SqlCommand("", ClsFunction.setcon())
         AddKhKeys(cmd)

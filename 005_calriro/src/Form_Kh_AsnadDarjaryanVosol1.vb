@@ -11,7 +11,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
     ''' </summary>
     Public code_gb, code_kb, code_mb, code_tb, code_t2b As Integer
 
-    Private Sub NewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewToolStripButton.Click
+    Protected Sub NewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewToolStripButton.Click
         ' A disabled number box marks a document that is not registered yet, and starting a new
         ' one is refused.
         If TextBoxX1.Enabled = False Then
@@ -62,7 +62,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         Reset()
     End Sub
 
-    Private Function max_code() As Integer
+    Protected Overridable Function max_code() As Integer
         Dim tbl As New DataTable
         ' The highest number is taken within the same fiscal year, code_a, code_sh, code_b,
         ' code_da and Noe = 1, so numbering restarts for each such combination.
@@ -76,7 +76,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
     End Function
 
-    Private Sub Entekhab()
+    Protected Overridable Sub Entekhab()
         Try
             Try
                 Dim txt As Integer = DataGridView1.Row
@@ -214,7 +214,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
     End Sub
 
-    Private Sub DgShowKoli()
+    Protected Overridable Sub DgShowKoli()
         Dim tbl_d As New DataTable
         tbl_d = objDbfunctions.FunQry("select * from daryaft1kh where    Noe=1 and   code_d='" & Val(TextBoxX1.Text) & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1' ", ClsFunction.DataType.DataTable)
         If tbl_d.Rows.Count > 0 Then
@@ -271,7 +271,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         DgShowKoli()
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton5.Click
+    Protected Overridable Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton5.Click
         Try
 
         Catch ex As Exception
@@ -292,7 +292,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End Try
     End Sub
 
-    Private Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton6.Click
+    Protected Overridable Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton6.Click
         Try
 
         Catch ex As Exception
@@ -311,7 +311,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End Try
     End Sub
 
-    Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton8.Click
+    Protected Overridable Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton8.Click
         Try
 
         Catch ex As Exception

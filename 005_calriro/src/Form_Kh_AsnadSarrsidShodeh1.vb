@@ -1,72 +1,20 @@
 Option Compare Text
 
 Imports System.Data.SqlClient
-' Handlers of Form_Kh_AsnadSarrsidShodeh1 ("اسناد سررسید نشده": received cheques at the cashbox not yet due, booked to
-' the cheques-at-the-cashbox pair, daryaft1kh Noe 0, cheques linked by IdKh), as on its sibling Form_Kh_AsnadDarjaryanVosol1:
-' Save posts the document through Form_sabt_sanada, as the other treasury forms do; ToolStripButton3
-' takes the posting back as b_sabt does on Form_Kh_Pardakht1; ToolStripButton1 deletes as on Form_Kh_AsnadNekol; ButtonX1 loads the list as on Form_Kh_AsnadVosola.
+' Form_Kh_AsnadSarrsidShodeh1 ("اسناد سررسید نشده": received cheques at the cashbox not yet due, booked to
+' the cheques-at-the-cashbox pair, daryaft1kh Noe 0 of the organisation's code_dy, cheques linked by IdKh) is its
+' sibling Form_Kh_AsnadDarjaryanVosol1's window; it overrides only the members whose documents, links and lines differ.
 
-Partial Public Class Form_Kh_AsnadSarrsidShodeh1
-    Inherits System.Windows.Forms.Form
+Public Class Form_Kh_AsnadSarrsidShodeh1
+    Inherits Form_Kh_AsnadDarjaryanVosol1
 
-    ''' <summary>
-    ''' Receiver account codes of the current document. DgShowKoli loads them and a new document
-    ''' header is inserted with them, so they stay 0 until a document has been loaded.
-    ''' </summary>
-    Public code_gb, code_kb, code_mb, code_tb, code_t2b As Integer
-
-    Private Sub NewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewToolStripButton.Click
-        ' A disabled number box marks a document that is not registered yet, and starting a new
-        ' one is refused.
-        If TextBoxX1.Enabled = False Then
-            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBoxX1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-        Else
-            Reset()
-        End If
-
+    Public Sub New()
+        MyBase.New()
+        Name = "Form_Kh_AsnadSarrsidShodeh1"
+        Text = "اسناد سررسید نشده"
     End Sub
 
-    Private Sub Form_Kh_AsnadSarrsidShodeh_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If TextBoxX1.Enabled = False Then
-            ' Closing is cancelled for the same reason as starting a new document.
-            e.Cancel = True
-            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBoxX1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-        Else
-        End If
-    End Sub
-
-    Private Sub Form_Kh_AsnadSarrsidShodeh_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
-        Select Case e.KeyCode
-            ' F2 starts a new document and F4 saves.
-            Case Keys.F2
-                NewToolStripButton_Click(Nothing, Nothing)
-            Case Keys.F5
-                ToolStripButton1_Click(Nothing, Nothing)
-            Case Keys.F8
-                ToolStripButton3_Click(Nothing, Nothing)
-            Case Keys.F4
-                SaveToolStripButton_Click(Nothing, Nothing)
-        End Select
-    End Sub
-
-    Private Sub Form_Kh_AsnadSarrsidShodeh1_Load(ByVal sender As Object, ByVal e As EventArgs)
-
-    End Sub
-
-    Private Sub Form_Kh_AsnadSarrsidShodeh_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        ' Fills IdKh (the link this screen sets when a cheque is ticked) on this fiscal year's cheques from the row of the previous year (salmali - 1)
-        ' that has the same sh_chek and sh_jari; for example a 1402 row gets the link of its 1401
-        ' row. Only rows still at 0 are touched, and isnull keeps 0 when there is no prior-year
-        ' match. SQL Server rejects the update if more than one prior-year row matches.
-        objDbfunctions.FunQry("update daryaft2 set  IdKh =isnull((select IdKh from  daryaft2 as a where salmali=daryaft2.salmali-1 and daryaft2.sh_chek=sh_chek and daryaft2.sh_jari=sh_jari  ),IdKh) where  (salmali = '" & id_salmali & "') AND IdKh=0", ClsFunction.DataType.DataTable)
-        ' Same carry-forward as above for IdDa, IdVo and IdNe, the links of the sibling documents.
-        objDbfunctions.FunQry("update daryaft2 set  IdDa =isnull((select IdDa from  daryaft2 as a where salmali=daryaft2.salmali-1 and daryaft2.sh_chek=sh_chek and daryaft2.sh_jari=sh_jari  ),IdDa) where  (salmali = '" & id_salmali & "') AND IdDa=0", ClsFunction.DataType.DataTable)
-        objDbfunctions.FunQry("update daryaft2 set  IdVo =isnull((select IdVo from  daryaft2 as a where salmali=daryaft2.salmali-1 and daryaft2.sh_chek=sh_chek and daryaft2.sh_jari=sh_jari  ),IdVo) where  (salmali = '" & id_salmali & "') AND IdVo=0", ClsFunction.DataType.DataTable)
-        objDbfunctions.FunQry("update daryaft2 set  IdNe =isnull((select IdNe from  daryaft2 as a where salmali=daryaft2.salmali-1 and daryaft2.sh_chek=sh_chek and daryaft2.sh_jari=sh_jari  ),IdNe) where  (salmali = '" & id_salmali & "') AND IdNe=0", ClsFunction.DataType.DataTable)
-        Reset()
-    End Sub
-
-    Private Function max_code() As Integer
+    Protected Overrides Function max_code() As Integer
         Dim tbl As New DataTable
         ' The highest number is taken within the same fiscal year, code_a, code_sh, code_b,
         ' code_da, code_dy and Noe = 0, so numbering restarts for each such combination.
@@ -80,7 +28,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         End If
     End Function
 
-    Private Sub Entekhab()
+    Protected Overrides Sub Entekhab()
         Try
             Try
                 Dim txt As Integer = DataGridView1.Row
@@ -206,19 +154,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
 
     End Sub
 
-    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp
-        Entekhab()
-
-    End Sub
-
-    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGridView1.KeyUp
-
-        If e.KeyCode = Keys.Space Then
-            Entekhab()
-        End If
-    End Sub
-
-    Private Sub DgShowKoli()
+    Protected Overrides Sub DgShowKoli()
         Dim tbl_d As New DataTable
         tbl_d = objDbfunctions.FunQry("select * from daryaft1kh where    Noe=0 and   code_d='" & Val(TextBoxX1.Text) & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         If tbl_d.Rows.Count > 0 Then
@@ -259,23 +195,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         End If
     End Sub
 
-    Private Sub TextBoxX1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxX1.KeyPress
-        ' Typing a digit while the whole text is selected replaces it instead of appending.
-        If Trim(TextBoxX1.SelectedText) = Trim(TextBoxX1.Text) And IsNumeric(e.KeyChar) Then
-            TextBoxX1.Clear()
-        End If
-        ' Only digits and backspace reach the box; ChrW(0) discards any other key.
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> vbBack Then
-            e.KeyChar = ChrW(0)
-        End If
-    End Sub
-
-    Private Sub TextBoxX1_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxX1.KeyUp
-        ' Every key release reloads, so typing a number moves straight to that document.
-        DgShowKoli()
-    End Sub
-
-    Private Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton5.Click
+    Protected Overrides Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
         Catch ex As Exception
@@ -296,7 +216,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         End Try
     End Sub
 
-    Private Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton6.Click
+    Protected Overrides Sub ToolStripButton6_Click(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
         Catch ex As Exception
@@ -315,7 +235,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         End Try
     End Sub
 
-    Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton8.Click
+    Protected Overrides Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
         Catch ex As Exception
@@ -334,36 +254,12 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         End Try
     End Sub
 
-
-    ''' <summary>
-    ''' Posts document TextBoxX1 through the voucher dialog (Form_sabt_sanada, which writes the
-    ''' voucher and stores its number on the daryaft1kh header), refused once the year's books
-    ''' are closed, when the document already has a voucher (t4) or has no ticked cheque.
-    ''' </summary>
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
-        If SaveToolStripButton.Enabled = False Then Exit Sub
-        If KhBooksClosed() Then
-            Pmsgbox.ShowMessage(1, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            Exit Sub
-        End If
-        If Val(t4.Text) <> 0 Then
-            Pmsgbox.ShowMessage(1, "فرم شماره " & TextBoxX1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            Exit Sub
-        End If
-        If Trim(TextBoxX1.Text) = "" Or Val(Replace(t2.Text, ",", "")) = 0 Then
-            Pmsgbox.ShowMessage(1, "اطلاعات کامل وارد نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            Exit Sub
-        End If
-        Form_sabt_sanada.ShowDialog()
-        DgShowKoli()
-    End Sub
-
     ''' <summary>
     ''' Takes the posting of document TextBoxX1 back: its lines (sh_atf = the document, noe_atf =
     ''' دریافت) leave voucher t4 and the header forgets the voucher. A voucher already made
     ''' permanent (sabt_m) must be taken back on the voucher itself first.
     ''' </summary>
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
+    Protected Overrides Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ToolStripButton3.Enabled = False Then Exit Sub
         If Val(t4.Text) = 0 Then
             Pmsgbox.ShowMessage(1, " فرم شماره " & TextBoxX1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -393,28 +289,11 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
         DgShowKoli()
     End Sub
 
-    Private Sub AddKhKeys(ByVal cmd As SqlCommand)
-        cmd.Parameters.AddWithValue("@code_s", Val(t4.Text))
-        cmd.Parameters.AddWithValue("@salmali", CStr(set_data.id_salmali))
-        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-    End Sub
-
-    ''' <summary>True once the fiscal year's books are closed (a noe 1 or 2 voucher exists).</summary>
-    Private Function KhBooksClosed() As Boolean
-        Dim cmd As New SqlCommand("select count(*) from sanad where (noe='1' or noe='2') and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
-        AddKhKeys(cmd)
-        Return Val(cmd.ExecuteScalar().ToString) > 0
-    End Function
-
     ''' <summary>
     ''' Deletes document TextBoxX1 (header in daryaft1kh, Noe 1) after the user agrees and
     ''' releases its cheques (IdKh = 0); refused once the document has a voucher (t4).
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Protected Overrides Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ToolStripButton1.Enabled = False Then Exit Sub
         If Trim(t4.Text) <> "" And Val(t4.Text) <> 0 Then
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBoxX1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -441,7 +320,7 @@ Partial Public Class Form_Kh_AsnadSarrsidShodeh1
     ''' fall due after the date in TextBoxX2, unticked,
     ''' and the cheques of document TextBoxX1, ticked. A posted document (t4) lists only its own.
     ''' </summary>
-    Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
+    Protected Overrides Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Const cols As String = " r, noe_chekA as noe_chek, mablag_chek, sh_chek, date_chek, sh_jari, name_bank_shobe, code_h_daramad_r, code_h_h_a, code_h_zv_h_a, code_h_t_a, code_h_zv_t_a, shomare_parvand, code_g_daramad_r, code_k_daramad_r, code_m_daramad_r, code_t_daramad_r, code_t2_daramad_r, code_g_h_a, code_k_h_a, code_m_h_a, code_t_h_a, code_t2_h_a, code_gv_h_a, code_zv_h_a, code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a, code_gv_t_a, code_zv_t_a, code_bank_shobe, id, saheb_chek, code_gv_daramad, code_zv_daramad, name_h_daramad_r, SharhChek FROM daryaft_show_kol where salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
         Dim cmd As New SqlCommand("", ClsFunction.setcon())
         AddKhKeys(cmd)
