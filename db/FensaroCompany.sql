@@ -6854,11 +6854,14 @@ SELECT b.*,
 FROM dbo.[p_av_moarefi_morakhasi] AS b
 GO
 
+-- The severance reserve items with their account, one row per fiscal year (salmali) whose chart holds
+-- it (NULL when none). D_Frm_Av_Sanavat writes its items without a council's codes and looks their
+-- accounts up in every council's chart: such an item takes its account from any chart that holds it.
 CREATE VIEW [dbo].[p_av_moarefi_Sanavat_show] AS
-SELECT b.*,
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS nvarchar(200)) AS [name_h]
+SELECT DISTINCT b.*, h.code_h, h.name_m AS [name_h], h.salmali
 FROM dbo.[p_av_moarefi_Sanavat] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = 0
+       AND h.code_a = ISNULL(b.code_a, h.code_a) AND h.code_sh = ISNULL(b.code_sh, h.code_sh) AND h.code_b = ISNULL(b.code_b, h.code_b) AND h.code_da = ISNULL(b.code_da, h.code_da) AND h.code_dy = ISNULL(b.code_dy, h.code_dy)
 GO
 
 CREATE VIEW [dbo].[p_av_moarefi_vam_show] AS
@@ -7068,13 +7071,18 @@ GO
 
 CREATE VIEW [dbo].[p_poste_sazemani_datagrid_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [vahed_sazemani]
+       (SELECT TOP (1) x.[nod_name] FROM dbo.[p_vahed_sazemani] AS x WHERE x.[id] = b.[id_vahed] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [vahed_sazemani]
 FROM dbo.[p_poste_sazemani] AS b
 GO
 
+-- Each employment type of a severance reserve item (written, as the item, without a council's codes)
+-- with its account in the chart as p_av_moarefi_Sanavat_show gives it and the type's name.
 CREATE VIEW [dbo].[p_sanavat_estekhdam_show] AS
-SELECT b.*
+SELECT DISTINCT b.*, h.code_h, h.name_m AS [name_h], h.salmali,
+       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE x.[code_estekhdam] = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [noe_estekhdam]
 FROM dbo.[p_sanavat_estekhdam_hesab] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = 0
+       AND h.code_a = ISNULL(b.code_a, h.code_a) AND h.code_sh = ISNULL(b.code_sh, h.code_sh) AND h.code_b = ISNULL(b.code_b, h.code_b) AND h.code_da = ISNULL(b.code_da, h.code_da) AND h.code_dy = ISNULL(b.code_dy, h.code_dy)
 GO
 
 -- An organisation with its branch (p_shobe, by code_shobe): the branch's name, number and account.

@@ -51,6 +51,8 @@ Public Class F1_Frm_Picker
         cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
         cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
         AddValues(cmd)
+        ' A default instance is shown again after it closed: the list is read afresh, not added to.
+        rows = New DataTable
         Try
             Dim da As New SqlDataAdapter(cmd)
             da.Fill(rows)

@@ -23,11 +23,12 @@ Partial Public Class PayrollTests
     End Sub
 
     ' "پست های سازمانی": a post of a unit made in "واحدهای سازمانی", the unit picked with F1,
-    ' saved with its code.
+    ' saved with its code and listed in the posts grid with its unit.
     <Fact>
     Public Sub PostIsSavedWithItsUnitAndCode()
         Dim unit As String = "واحد " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim post As String = "پست " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim gridUnit As String = Nothing
         Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "واحدهایسازمانیToolStripMenuItem")),
                 Window(Of B_Frm_Vahede_sazemani)(Sub(f)
                                                      Click(f, "NewRootToolStripButton")
@@ -49,10 +50,14 @@ Partial Public Class PayrollTests
                 Window(Of B_Frm_Poste_sazemani)(Sub(f)
                                                     Field(Of Control)(f, "Tcode").Text = "P-17"
                                                     Click(f, "saveToolStripButton")
+                                                    Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                    Application.RaiseIdle(EventArgs.Empty)
+                                                    gridUnit = String.Join(";", grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(1).Value & "") = post).Select(Function(r) Trim(r.Cells(2).Value & "")))
                                                     f.Close()
                                                 End Sub))
         Dim rows As DataTable = Query("select p.code,v.nod_name from p_poste_sazemani p join p_vahed_sazemani v on v.id=p.id_vahed and v.code_dy=p.code_dy where p.name_post=@p0 and p.code_dy=@p1", post, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(unit, gridUnit)
         Assert.Equal("P-17", rows.Rows(0)("code").ToString().Trim())
         Assert.Equal(unit, rows.Rows(0)("nod_name").ToString().Trim())
     End Sub
@@ -142,10 +147,13 @@ Partial Public Class PayrollTests
     End Sub
 
     ' "معرفی ذخیره سنوات": the severance reserve's account picked with F1 from the council's chart
-    ' is saved with the account's codes.
+    ' is saved with the account's codes; the window's list shows the item with its account, and
+    ' the item chosen there is renamed with Edit and Save, its account kept.
     <Fact>
     Public Sub SeveranceReserveIsSavedWithThePickedAccount()
         Dim name As String = "سنوات " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim renamed As String = name & " اصلاح"
+        Dim listed As String = Nothing
         Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیذخیرهسنواتToolStripMenuItem")),
                 Window(Of D_Frm_Av_Sanavat)(Sub(f)
                                                 Click(f, "NewToolStripButton")
@@ -156,11 +164,20 @@ Partial Public Class PayrollTests
                 Window(Of Form_entakhab_hasab_asli)(Sub(picker) Pick(picker, "701001")),
                 Window(Of D_Frm_Av_Sanavat)(Sub(f)
                                                 Click(f, "SaveToolStripButton")
+                                                Tab(f, "TabControl2", "TabItem1")
+                                                Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+                                                ClickRow(grid, 0, name)
+                                                listed = Trim(grid.CurrentRow.Cells(2).Value & "")
+                                                Click(f, "EditToolStripButton")
+                                                Field(Of Control)(f, "TextBox2").Text = renamed
+                                                Click(f, "SaveToolStripButton")
                                                 f.Close()
                                             End Sub))
-        Dim rows As DataTable = Query("select code_g,code_k,code_m,code_t from p_av_moarefi_Sanavat where name_Sanavat=@p0", name)
+        Assert.Equal("701001", listed)
+        Dim rows As DataTable = Query("select code_g,code_k,code_m,code_t from p_av_moarefi_Sanavat where name_Sanavat in (@p0,@p1)", name, renamed)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal({7, 1, 1, 0}, {0, 1, 2, 3}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+        Assert.Equal(1, Query("select name_Sanavat from p_av_moarefi_Sanavat where name_Sanavat=@p0", renamed).Rows.Count)
     End Sub
 
     ' "اطلاعات پرسنل", ضمائم: a file chosen in the attachments window of a new person is stored
