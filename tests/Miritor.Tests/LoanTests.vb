@@ -11,13 +11,15 @@ Partial Public Class PayrollTests
 
     ' Loans: a loan type (معرفی وام), then a person's loan (وام) of 6,000,000 in instalments of
     ' 2,000,000 from Farvardin, taken from the person's account (کسر از حساب); the three monthly
-    ' instalments are its rows, and Farvardin's pay calculation deducts the first from net pay.
+    ' instalments are its rows, and Farvardin's pay calculation deducts the first from net pay. The
+    ' loan picker, closed and opened again, lists the loan once.
     <Fact>
     Public Sub LoanInstalmentIsDeductedFromTheMonthsPay()
         Dim paid As PaidStaff = PaidPerson()
         Dim code As String = CStr(New Random().Next(100000, 999999))
         Dim loan As String = "وام " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim listed As New List(Of String)
+        Dim offered As Integer = 0
         ' The person's hiring decree as Decree makes it, under a decree number of their own.
         Dim hiring As Stage() = Decree(code, "حکم استخدام", Function() paid.Type, paid.TypeName, paid.Pay)
         hiring(2) = Window(Of F_Frm_Ev_Ahkam_Moshakhasat)(Sub(f)
@@ -45,7 +47,13 @@ Partial Public Class PayrollTests
                 hiring,
                 Window(Of Frm_Main_payroll)(Sub(main) Click(main, "وامفردیToolStripMenuItem")),
                 Window(Of D_Frm_Av_Vam_Fardi)(Sub(f) Press(f, "t3", Keys.F1)),
-                Window(Of F1_Frm_Av_Vam)(Sub(picker) PickName(picker, loan)),
+                Window(Of F1_Frm_Av_Vam)(Sub(picker) picker.Close()),
+                Window(Of D_Frm_Av_Vam_Fardi)(Sub(f) Press(f, "t3", Keys.F1)),
+                Window(Of F1_Frm_Av_Vam)(Sub(picker)
+                                             Application.RaiseIdle(EventArgs.Empty)
+                                             offered = Field(Of DataGridView)(picker, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Trim(r.Cells(1).Value & "") = loan)
+                                             PickName(picker, loan)
+                                         End Sub),
                 Window(Of D_Frm_Av_Vam_Fardi)(Sub(f)
                                                  Field(Of Control)(f, "t3").Focus()
                                                  Press(f, "t4", Keys.F1)
@@ -67,6 +75,8 @@ Partial Public Class PayrollTests
                                              End Sub),
                 MonthlyPay(Function() paid.Type, 1))
         Assert.Contains(loan, listed)
+        ' The loan picker, opened a second time, lists the loan once.
+        Assert.Equal(1, offered)
         Dim instalments As DataTable = Query("select t.sale_geste,t.mah_geste,t.mablage_gest from p_av_vam_fardiATakhsis t join p_av_vam_fardiA a on a.shomare=t.shomare and a.code_dy=t.code_dy where a.code_p=@p0 and a.code_dy=@p1 and a.name_vam=@p2 order by t.mah_geste", code, Scope, loan)
         Assert.Equal({Year & " 1 2000000", Year & " 2 2000000", Year & " 3 2000000"},
                      instalments.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & CDec(r(2)).ToString("0")).ToArray())
