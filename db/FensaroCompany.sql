@@ -6818,15 +6818,17 @@ LEFT JOIN dbo.code_hasab AS hb ON hb.salmali = n.salmali AND hb.code_g = n.code_
 LEFT JOIN dbo.code_hasab AS hc ON hc.salmali = n.salmali AND hc.code_g = n.code_g_bas AND hc.code_k = n.code_k_bas AND hc.code_m = n.code_m_bas AND hc.code_t = n.code_t_bas AND hc.code_t2 = n.code_t2_bas AND hc.code_dy = n.code_dy
 GO
 
+-- An advance payment's lines with the person's name, advance account (p_ep_hasab's *alalhasabh codes)
+-- and that account's code and name in the line's year (M_Frm_As_Pardakht_alalhasab's bank list).
 CREATE VIEW [dbo].[p_As_Pardakht_alalhasab_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [code_g],
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS int) AS [code_k],
-       CAST(NULL AS int) AS [code_m],
-       CAST(NULL AS int) AS [code_t],
-       CAST(NULL AS nvarchar(50)) AS [family_p],
-       CAST(NULL AS nvarchar(200)) AS [name_h],
+       (SELECT TOP (1) x.[code_galalhasabh] FROM dbo.[p_ep_hasab] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_g],
+       (SELECT TOP (1) h.[code_h] FROM dbo.[p_ep_hasab] AS x INNER JOIN dbo.code_hasab AS h ON h.code_g = x.code_galalhasabh AND h.code_k = x.code_kalalhasabh AND h.code_m = x.code_malalhasabh AND h.code_t = x.code_talalhasabh AND h.code_t2 = ISNULL(x.code_t2alalhasabh, 0) AND h.code_a = x.code_a AND h.code_sh = x.code_sh AND h.code_b = x.code_b AND h.code_da = x.code_da AND h.code_dy = x.code_dy WHERE h.[salmali] = b.[salmali] AND x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h],
+       (SELECT TOP (1) x.[code_kalalhasabh] FROM dbo.[p_ep_hasab] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_k],
+       (SELECT TOP (1) x.[code_malalhasabh] FROM dbo.[p_ep_hasab] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_m],
+       (SELECT TOP (1) x.[code_talalhasabh] FROM dbo.[p_ep_hasab] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t],
+       (SELECT TOP (1) x.[family_p] FROM dbo.[p_etlate_persnel] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [family_p],
+       (SELECT TOP (1) h.[name_m] FROM dbo.[p_ep_hasab] AS x INNER JOIN dbo.code_hasab AS h ON h.code_g = x.code_galalhasabh AND h.code_k = x.code_kalalhasabh AND h.code_m = x.code_malalhasabh AND h.code_t = x.code_talalhasabh AND h.code_t2 = ISNULL(x.code_t2alalhasabh, 0) AND h.code_a = x.code_a AND h.code_sh = x.code_sh AND h.code_b = x.code_b AND h.code_da = x.code_da AND h.code_dy = x.code_dy WHERE h.[salmali] = b.[salmali] AND x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h],
        (SELECT TOP (1) x.[name_p] FROM dbo.[p_etlate_persnel] AS x WHERE x.[code_p] = b.[code_p] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_p]
 FROM dbo.[p_As_Pardakht_alalhasab] AS b
 GO
@@ -6845,12 +6847,15 @@ SELECT b.*
 FROM dbo.[p_av_moarefi_mazaya] AS b
 GO
 
+-- A leave type with the work-time item property it stands on (p_av_karkard_khososiat: its kind, the
+-- leave's mabna, and its start) and its employment type's name. D_Frm_Av_Morakhasi writes leave types
+-- without a council's codes, so they match those rows of any council.
 CREATE VIEW [dbo].[p_av_moarefi_morakhasi_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [mabna],
-       CAST(NULL AS nvarchar(50)) AS [mahe_ejra_karkard],
-       CAST(NULL AS nvarchar(50)) AS [noe_estekhdam],
-       CAST(NULL AS nvarchar(50)) AS [sale_ejra_karkard]
+       (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [mabna],
+       (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [mahe_ejra_karkard],
+       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [noe_estekhdam],
+       (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [sale_ejra_karkard]
 FROM dbo.[p_av_moarefi_morakhasi] AS b
 GO
 
@@ -6897,11 +6902,12 @@ SELECT b.*
 FROM dbo.[p_ep_adres] AS b
 GO
 
+-- A person's bank account with its bank (p_sazeman) and the bank's branch (p_shobe), as p_bank_show.
 CREATE VIEW [dbo].[p_ep_bank_show] AS
 SELECT b.*,
        (SELECT TOP (1) x.[name_sazeman] FROM dbo.[p_sazeman] AS x WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_sazeman],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_ep_Bank] AS b
 GO
 
@@ -6911,9 +6917,10 @@ SELECT b.*,
 FROM dbo.[p_ep_maliat] AS b
 GO
 
+-- A person's earlier jobs with the post's name.
 CREATE VIEW [dbo].[p_ep_sabege_datagrid_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(200)) AS [name_post]
+       (SELECT TOP (1) x.[name_post] FROM dbo.[p_poste_sazemani] AS x WHERE x.[id] = b.[id_post] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_post]
 FROM dbo.[p_ep_sabege] AS b
 GO
 
@@ -6925,55 +6932,62 @@ SELECT b.*,
 FROM dbo.[p_ep_tahsilat] AS b
 GO
 
+-- An employment type with the branches (p_shobe) of what it names: its tax office (p_etelaate_maliat by
+-- shomare_parvande, *_daraye), its workshop (p_kargah by code_taminejtemai, which B_Frm_Estekhtam saves
+-- as code_kargah; *_taminajtamai) and its insurers (p_sazeman by code_bime*; code_shobe_bimedarmani is the
+-- health insurer's branch number, which the window looks the insurer up by).
 CREATE VIEW [dbo].[p_estekhdamShow] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_kargah],
-       CAST(NULL AS nvarchar(50)) AS [code_shobe_bimedarmani],
+       b.[code_taminejtemai] AS [code_kargah],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedarmani] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_shobe_bimedarmani],
        (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimealborz],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimebazneshastagi],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedana],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedarmani],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_daraye],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_taminajtamai],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimealborz],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimebazneshastagi],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimedana],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_daraye],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_taminajtamai]
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimealborz] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimealborz],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimebazneshastagi] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimebazneshastagi],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedana] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimedana],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedarmani] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimedarmani],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_etelaate_maliat] AS m INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = m.code_sazeman AND x.code_a = m.code_a AND x.code_sh = m.code_sh AND x.code_b = m.code_b AND x.code_da = m.code_da AND x.code_dy = m.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE m.[shomare_parvande] = b.[shomare_parvande] AND m.[code_a] = b.[code_a] AND m.[code_sh] = b.[code_sh] AND m.[code_b] = b.[code_b] AND m.[code_da] = b.[code_da] AND m.[code_dy] = b.[code_dy]) AS [name_shobe_daraye],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_kargah] AS k INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = k.code_sazeman AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE k.[code_kargah] = b.[code_taminejtemai] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sh] AND k.[code_b] = b.[code_b] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]) AS [name_shobe_taminajtamai],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimealborz] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimealborz],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimebazneshastagi] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimebazneshastagi],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedana] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimedana],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_etelaate_maliat] AS m INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = m.code_sazeman AND x.code_a = m.code_a AND x.code_sh = m.code_sh AND x.code_b = m.code_b AND x.code_da = m.code_da AND x.code_dy = m.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE m.[shomare_parvande] = b.[shomare_parvande] AND m.[code_a] = b.[code_a] AND m.[code_sh] = b.[code_sh] AND m.[code_b] = b.[code_b] AND m.[code_da] = b.[code_da] AND m.[code_dy] = b.[code_dy]) AS [shomare_shobe_daraye],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_kargah] AS k INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = k.code_sazeman AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE k.[code_kargah] = b.[code_taminejtemai] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sh] AND k.[code_b] = b.[code_b] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]) AS [shomare_shobe_taminajtamai]
 FROM dbo.[p_estekhdam] AS b
 GO
 
+-- A tax record with its taxpayer's name and its organisation's branch (p_sazeman, p_shobe).
 CREATE VIEW [dbo].[p_etelaate_maliat_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(200)) AS [name_moadi],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       LTRIM(RTRIM(ISNULL(b.[nam], N'') + N' ' + ISNULL(b.[famili_sherkat], N''))) AS [name_moadi],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_etelaate_maliat] AS b
 GO
 
+-- A person with the cities of issue and birth (p_shahr, the shared list).
 CREATE VIEW [dbo].[p_etlate_persnel_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(200)) AS [name_shahr_sodor],
-       CAST(NULL AS nvarchar(200)) AS [name_shahr_tavalod]
+       (SELECT TOP (1) x.[name_shahr] FROM dbo.[p_shahr] AS x WHERE CAST(x.[code_keshvar] AS nvarchar(50)) = b.[code_keshvar_sodor] AND CAST(x.[code_ostan] AS nvarchar(50)) = b.[code_ostan_sodor] AND CAST(x.[code_shahr] AS nvarchar(50)) = CAST(b.[code_shahr_sodor] AS nvarchar(50))) AS [name_shahr_sodor],
+       (SELECT TOP (1) x.[name_shahr] FROM dbo.[p_shahr] AS x WHERE CAST(x.[code_keshvar] AS nvarchar(50)) = b.[code_keshvar_tavalod] AND CAST(x.[code_ostan] AS nvarchar(50)) = b.[code_ostan_tavalod] AND CAST(x.[code_shahr] AS nvarchar(50)) = CAST(b.[code_shahr_tavalod] AS nvarchar(50))) AS [name_shahr_tavalod]
 FROM dbo.[p_etlate_persnel] AS b
 GO
 
+-- A decree's insurance and tax settings with their branches, as p_estekhdamShow gives the type's.
 CREATE VIEW [dbo].[p_Ev_Ahkam_Sayer_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_shobe_bimedarmani],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedarmani] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_shobe_bimedarmani],
        (SELECT TOP (1) x.[name_gorohe_maliati] FROM dbo.[p_gorohe_maliati] AS x WHERE x.[code_gorohe_maliati] = b.[code_gorohe_maliati] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_gorohe_maliati],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimealborz],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimebazneshastagi],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedana],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_bimedarmani],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_daraye],
-       CAST(NULL AS nvarchar(200)) AS [name_shobe_taminajtamai],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimealborz],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimebazneshastagi],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_bimedana],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_daraye],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe_taminajtamai]
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimealborz] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimealborz],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimebazneshastagi] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimebazneshastagi],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedana] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimedana],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedarmani] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe_bimedarmani],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_etelaate_maliat] AS m INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = m.code_sazeman AND x.code_a = m.code_a AND x.code_sh = m.code_sh AND x.code_b = m.code_b AND x.code_da = m.code_da AND x.code_dy = m.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE m.[shomare_parvande] = b.[shomare_parvande] AND m.[code_a] = b.[code_a] AND m.[code_sh] = b.[code_sh] AND m.[code_b] = b.[code_b] AND m.[code_da] = b.[code_da] AND m.[code_dy] = b.[code_dy]) AS [name_shobe_daraye],
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_kargah] AS k INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = k.code_sazeman AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE k.[code_kargah] = b.[code_taminejtemai] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sh] AND k.[code_b] = b.[code_b] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]) AS [name_shobe_taminajtamai],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimealborz] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimealborz],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimebazneshastagi] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimebazneshastagi],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_bimedana] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe_bimedana],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_etelaate_maliat] AS m INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = m.code_sazeman AND x.code_a = m.code_a AND x.code_sh = m.code_sh AND x.code_b = m.code_b AND x.code_da = m.code_da AND x.code_dy = m.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE m.[shomare_parvande] = b.[shomare_parvande] AND m.[code_a] = b.[code_a] AND m.[code_sh] = b.[code_sh] AND m.[code_b] = b.[code_b] AND m.[code_da] = b.[code_da] AND m.[code_dy] = b.[code_dy]) AS [shomare_shobe_daraye],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_kargah] AS k INNER JOIN dbo.[p_sazeman] AS x ON x.code_sazeman = k.code_sazeman AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE k.[code_kargah] = b.[code_taminejtemai] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sh] AND k.[code_b] = b.[code_b] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]) AS [shomare_shobe_taminajtamai]
 FROM dbo.[p_Ev_Ahkam_Sayer] AS b
 GO
 
@@ -6999,26 +7013,33 @@ SELECT b.*, b.mablag_ta - b.mablag_az AS [mablag_mashmul], (b.mablag_ta - b.mabl
 FROM dbo.[p_jadval_peyvastmaliat] AS b
 GO
 
+-- A workshop with its organisation's branch (p_sazeman, p_shobe).
 CREATE VIEW [dbo].[p_kargah_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(200)) AS [name_shobe],
-       CAST(NULL AS nvarchar(50)) AS [shomare_shobe]
+       (SELECT TOP (1) y.[name_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_shobe],
+       (SELECT TOP (1) y.[shomare_shobe] FROM dbo.[p_sazeman] AS x INNER JOIN dbo.[p_shobe] AS y ON y.code_shobe = x.code_shobe AND y.code_a = x.code_a AND y.code_sh = x.code_sh AND y.code_b = x.code_b AND y.code_da = x.code_da AND y.code_dy = x.code_dy WHERE x.[code_sazeman] = b.[code_sazeman] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [shomare_shobe]
 FROM dbo.[p_kargah] AS b
 GO
 
+-- The health insurance rules with each share's rate, or its amount where no rate is set (the grid
+-- shows whichever was entered).
 CREATE VIEW [dbo].[p_khadamat_darmani_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [a1],
-       CAST(NULL AS nvarchar(50)) AS [a2],
-       CAST(NULL AS nvarchar(50)) AS [b1],
-       CAST(NULL AS nvarchar(50)) AS [b2]
+       ISNULL(b.[darsad_a1], b.[mablag_a1]) AS [a1],
+       ISNULL(b.[darsad_a2], b.[mablag_a2]) AS [a2],
+       ISNULL(b.[darsad_b1], b.[mablag_b1]) AS [b1],
+       ISNULL(b.[darsad_b2], b.[mablag_b2]) AS [b2]
 FROM dbo.[p_khadamat_darmani] AS b
 GO
 
+-- The accounts of deductions (and below of earnings and commitments) per employment type, with the
+-- fiscal year of the account in the chart, one row per year that holds it, as p_eydi_estekhdam_show.
 CREATE VIEW [dbo].[p_kosorat_estekhdam_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [salmali]
+       h.salmali AS [salmali]
 FROM dbo.[p_kosorat_estekhdam_hesab] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 -- The mission voucher's lines (M_Frm_As_Asnad_Riz.db_showmamoriyat sums them per account): each
@@ -7065,10 +7086,13 @@ GO
 
 CREATE VIEW [dbo].[p_mazaya_estekhdam_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [salmali]
+       h.salmali AS [salmali]
 FROM dbo.[p_mazaya_estekhdam_hesab] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
+-- A post with its unit's name (p_vahed_sazemani), the posts grid's unit column.
 CREATE VIEW [dbo].[p_poste_sazemani_datagrid_show] AS
 SELECT b.*,
        (SELECT TOP (1) x.[nod_name] FROM dbo.[p_vahed_sazemani] AS x WHERE x.[id] = b.[id_vahed] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [vahed_sazemani]
@@ -7107,18 +7131,23 @@ SELECT b.*,
 FROM dbo.[p_shahr] AS b
 GO
 
+-- A branch with its account's code, name and fiscal year in the chart, one row per year, as p_bank_show.
 CREATE VIEW [dbo].[p_shobe_show] AS
 SELECT b.*,
-       CAST(NULL AS char(20)) AS [code_h],
-       CAST(NULL AS nvarchar(200)) AS [name_h],
-       CAST(NULL AS int) AS [salmali]
+       h.code_h AS [code_h],
+       h.name_m AS [name_h],
+       h.salmali AS [salmali]
 FROM dbo.[p_shobe] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[p_taahodat_estekhdam_show] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [salmali]
+       h.salmali AS [salmali]
 FROM dbo.[p_taahodat_estekhdam_hesab] AS b
+     LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = ISNULL(b.code_t2, 0)
+       AND h.code_a = b.code_a AND h.code_sh = b.code_sh AND h.code_b = b.code_b AND h.code_da = b.code_da AND h.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[p_vam_estekhdam_show] AS
