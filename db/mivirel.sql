@@ -21,8 +21,8 @@ CREATE TABLE [dbo].[amzakonadegan] (
 GO
 
 CREATE TABLE [dbo].[anbar] (
-    [name] nvarchar(200) NULL,
     [code] numeric(18, 0) NULL,
+    [name] nvarchar(200) NULL,
     [salmali] int NULL
 )
 GO

@@ -296,8 +296,8 @@ Public Class Form_entakhab_anbar_a1
                 Form_havala_masraf_dakhalia.DataGridView1.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value)
                 Form_havala_masraf_dakhalia.DataGridView1.CurrentRow.Cells(2).Value = Trim(DataGridView1.CurrentRow.Cells(1).Value)
             End If
-            ' The code field selects one of eight target boxes. Only the code is written, not the
-            ' name.
+            ' The code field selects one of eight target boxes. Only the code is written; the
+            ' window names it in the box beside.
             If Form_gozaresh_Anbardaria.Visible = True And Form_gozaresh_Anbardaria.code = 1 Then Form_gozaresh_Anbardaria.TextBox57.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
             If Form_gozaresh_Anbardaria.Visible = True And Form_gozaresh_Anbardaria.code = 2 Then Form_gozaresh_Anbardaria.TextBox55.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
             If Form_gozaresh_Anbardaria.Visible = True And Form_gozaresh_Anbardaria.code = 3 Then Form_gozaresh_Anbardaria.TextBox21.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)

@@ -10,6 +10,13 @@ Public Class mojode_a_dAnbarGardania
         End Get
     End Property
 
+    ' The layout's table keeps the opening balance's name (its formula's), located at the stock count of assets.
+    Public Overrides ReadOnly Property SourceLocation() As String
+        Get
+            Return "anbargardania"
+        End Get
+    End Property
+
     Public Overrides Property ResourceName() As String
         Get
             Return "mojode_a_dAnbarGardania.rpt"

@@ -39,8 +39,11 @@ namespace CrystalDecisions.CrystalReports.Engine
         /// </summary>
         public virtual string SourceName { get { return ""; } }
 
+        /// <summary>The table the source's rows are read from (its Location), where the layout's table names another.</summary>
+        public virtual string SourceLocation { get { return SourceName; } }
+
         /// <summary>The data source tables (those handed over, else the report's source), each with the logon the program applies to it.</summary>
-        public Database Database { get { return database ?? (database = new Database(data, given ? "" : SourceName)); } }
+        public Database Database { get { return database ?? (database = new Database(data, given ? "" : SourceName, SourceLocation)); } }
 
         /// <summary>The tables given by SetDataSource, as they were when given; else the rows the report reads from its source.</summary>
         internal DataSet Rows() { return given ? data : SourceRows.Read(this); }
@@ -357,11 +360,11 @@ namespace CrystalDecisions.CrystalReports.Engine
     /// <summary>The report's data source tables.</summary>
     public class Database
     {
-        internal Database(DataSet data, string source)
+        internal Database(DataSet data, string source, string location)
         {
             var names = data.Tables.Cast<DataTable>().Select(t => t.TableName).ToList();
             if (names.Count == 0 && !string.IsNullOrEmpty(source)) names.Add(source);
-            Tables = new Tables(names.Select(n => new Table(n)));
+            Tables = new Tables(names.Select(n => new Table(n) { Location = n == source ? location : n }));
         }
 
         public Tables Tables { get; }

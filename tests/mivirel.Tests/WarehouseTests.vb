@@ -264,31 +264,35 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
-    Public Sub StockCountPrintsTheOpeningBalanceOfItsNumber()
+    Public Sub StockCountsPrintTheirCountedLinesNotTheOpeningBalanceOfTheirNumber()
         Records.Base()
         Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
+        Sql("delete from anbargardania where salmali=@p0", CInt(Year))
         Sql("delete from mojode_aval_dore where salmali=@p0", CInt(Year))
-        Dim rows As DataTable = Nothing
+        Dim printed As New List(Of String)
         Dim t = Answer()
         Try
             OpeningBalance()
-            Within(Of Form_anbargardani)(Sub() Item(Main, "لیستانبارکردانیToolStripMenuItem").PerformClick(),
-                Sub(f)
-                    SetText(f, "TextBox2", "1402/12/29")
-                    SetText(f, "TextBox6", CStr(Anbar))
-                    Press(Member(f, "TextBox6"), Keys.Enter)
-                    Cell(Grid(f), 0, 1, "11")
-                    Cell(Grid(f), 0, 4, 9)
-                    Cell(Grid(f), 0, 5, 2000)
-                    Click(f, "SaveToolStripButton")
-                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) rows = PrintedRows(g))
-                End Sub)
+            ' The goods count (9 bags of cement) and the assets count (3 desks), each from its menu item.
+            For Each count As String() In {New String() {"لیستانبارکردانیToolStripMenuItem", "11", "9"}, New String() {"لیستاموالگردانیToolStripMenuItem", "21", "3"}}
+                Within(Of Form_anbargardani)(Sub() Item(Main, count(0)).PerformClick(),
+                    Sub(f)
+                        SetText(f, "TextBox2", "1402/12/29")
+                        SetText(f, "TextBox6", CStr(Anbar))
+                        Press(Member(f, "TextBox6"), Keys.Enter)
+                        Cell(Grid(f), 0, 1, count(1))
+                        Cell(Grid(f), 0, 4, count(2))
+                        Cell(Grid(f), 0, 5, 2000)
+                        Click(f, "SaveToolStripButton")
+                        Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
+                            Sub(g) printed.AddRange(PrintedRows(g).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"code_k", "tadad", "mablag_k", "code_a"}.Select(Function(c) Trim(r(c) & ""))))))
+                    End Sub)
+            Next
         Finally
             t.Stop()
         End Try
-        ' Its layout reads mojode_aval_dore, the lines of the year's document of the list's number.
-        Dim line = rows.Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"11", "10", "20000", Anbar.ToString()}, {"code_k", "tadad", "mablag_k", "code_a"}.Select(Function(c) Trim(line(c) & "")).ToArray())
+        ' The layouts name mojode_aval_dore, but each prints its own list's lines, not the 10 bags of opening balance 1.
+        Assert.Equal({"11|9|18000|" & Anbar, "21|3|6000|" & Anbar}, printed.ToArray())
     End Sub
 
     <Fact>
@@ -328,8 +332,8 @@ Public Class WarehouseTests
             t.Stop()
         End Try
         Assert.True(CBool(Sql("select min(cast(Sabt as int)) from mojode_aval_dore_amval where salmali=@p0 and code=1", CInt(Year))), String.Join(" / ", seen))
-        ' Two desks of the warehouse, each one asset under its own number; the empty line Enter left is dropped.
-        Assert.Equal(2, CInt(Sql("select count(*) from mojode_aval_dore_amval where code=1 and code_k=21 and code_a=@p0 and tadad=1 and name_k=@p1", CStr(Anbar), "میز")))
+        ' Two desks of the warehouse, named as defined, each one asset under its own number; the empty line Enter left is dropped.
+        Assert.Equal(2, CInt(Sql("select count(*) from mojode_aval_dore_amval where code=1 and code_k=21 and code_a=@p0 and tadad=1 and name_k=@p1 and name_a=@p2", CStr(Anbar), "میز", "انبار مرکزی")))
         Assert.Equal(1200000, CInt(Sql("select sum(cast(mablag_k as float)) from mojode_aval_dore_amval where code=1")))
         Dim first = CInt(Sql("select sh_amval from mojode_aval_dore_amval where code=1 and r=1 and mablag_v='500000'"))
         Assert.True(first > 0)
@@ -463,7 +467,7 @@ Public Class WarehouseTests
         Finally
             t.Stop()
         End Try
-        Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92'", CInt(Year))), String.Join(" / ", seen))
+        Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92' and name_a1=@p1 and name_a2=@p2", CInt(Year), "انبار مرکزی", "انبار فرعی")), String.Join(" / ", seen))
         Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
     End Sub
 End Class
