@@ -94,4 +94,30 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
         Bind(DataGridView11, dt, names)
     End Sub
 
+    ''' <summary>
+    ''' "فیلتر - F3": the filter dialog, whose Show (nomayesh) lists the register under its conditions,
+    ''' as Form_Kh_Vosol1's F3 opens Form_Kh_Vosol_Filter.
+    ''' </summary>
+    Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton4.Click
+        Form_Kh_Daftar_As_Daryaftani_Filter.ShowDialog()
+        Form_Kh_Daftar_As_Daryaftani_Filter.Dispose()
+    End Sub
+
+    ''' <summary>"حذف فیلتر": drops the filter's conditions and lists the tab shown again.</summary>
+    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
+        Form_Kh_Daftar_As_Daryaftani_Filter.shart = "" : Form_Kh_Daftar_As_Daryaftani_Filter.shart_daramad1 = "" : Form_Kh_Daftar_As_Daryaftani_Filter.shart_bank1 = ""
+        If TabControl1.SelectedTabIndex = 0 Then dg_show1() Else dg_show()
+    End Sub
+
+    Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton2.Click
+        Close()
+    End Sub
+
+    ' The keys the toolbar names (KeyPreview is on): F3 filter, F6 print, Esc back.
+    Private Sub Form_Kh_Daftar_As_Daryaftani_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F3 Then ToolStripButton4_Click(Me, EventArgs.Empty)
+        If e.KeyCode = Keys.F6 Then print()
+        If e.KeyCode = Keys.Escape Then Close()
+    End Sub
+
 End Class

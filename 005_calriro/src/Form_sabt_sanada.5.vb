@@ -180,10 +180,6 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bed1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bed1.ExecuteNonQuery()
-                Try
-                    soratvazyat_bed1.ExecuteNonQuery()
-                Catch ex As Exception
-                End Try
                 x = x + 1
 
                 Dim soratvazyat_bes1 As SqlClient.SqlCommand
@@ -222,10 +218,6 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bes1.ExecuteNonQuery()
-                Try
-                    soratvazyat_bes1.ExecuteNonQuery()
-                Catch ex As Exception
-                End Try
                 x = x + 1
             Else
                 Dim soratvazyat_bes1 As SqlClient.SqlCommand
@@ -264,10 +256,6 @@ Partial Public Class Form_sabt_sanada
                 soratvazyat_bes1.Parameters.AddWithValue("@noe_atf", "صورت وضعيت")
 
                 soratvazyat_bes1.ExecuteNonQuery()
-                Try
-                    soratvazyat_bes1.ExecuteNonQuery()
-                Catch ex As Exception
-                End Try
                 x = x + 1
             End If
         Next

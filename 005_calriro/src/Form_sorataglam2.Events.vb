@@ -47,7 +47,7 @@ Partial Public Class Form_sorataglam2
     ' net and payable; the line is saved (sabt2) and the header with it (sabt1).
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         If Val(t4.Text) > 0 Then Exit Sub
-        If e.ColumnIndex = 2 Then LineAccount()
+        If e.ColumnIndex = 2 Then LineAccount(DataGridView1.CurrentRow, 14)
         LineAmounts()
         LinePlace(DataGridView1.CurrentRow, TIdBank.Text, g1, k1, m1, t1, t2)
         sabt2()
@@ -55,12 +55,11 @@ Partial Public Class Form_sorataglam2
     End Sub
 
     ''' <summary>
-    ''' The account whose code was typed in column 2 of the current line (hasab_kol, as its twin
-    ''' Form_DaramadTax.test_code_hasab reads it) fills columns 14..18; an unknown code is cleared
-    ''' with the message that it does not exist.
+    ''' The account whose code was typed in column 2 of a line (hasab_kol, as its twin
+    ''' Form_DaramadTax.test_code_hasab reads it) fills the five cells from first (14..18 here, 8..12
+    ''' in Form_soratvazyat); an unknown code is cleared with the message that it does not exist.
     ''' </summary>
-    Private Sub LineAccount()
-        Dim row As DataGridViewRow = DataGridView1.CurrentRow
+    Friend Shared Sub LineAccount(ByVal row As DataGridViewRow, ByVal first As Integer)
         Dim cmd As New SqlCommand("select code_g,code_k,code_m,code_t,code_t2 from hasab_kol where " & ShartCodeHesab & " salmali=@salmali and code_h=@code_h and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
         cmd.Parameters.AddWithValue("@salmali", Val(id_salmali))
         cmd.Parameters.AddWithValue("@code_h", Trim(row.Cells(2).Value & ""))
@@ -77,7 +76,7 @@ Partial Public Class Form_sorataglam2
             Exit Sub
         End If
         For c As Integer = 0 To 4
-            row.Cells(14 + c).Value = Val(dt.Rows(0)(c).ToString)
+            row.Cells(first + c).Value = Val(dt.Rows(0)(c).ToString)
         Next
     End Sub
 

@@ -146,7 +146,7 @@ Partial Public Class Form_soratvazyat
             DataGridView1.AlternatingRowsDefaultCellStyle = dgvCellStyle1
             t4.Text = ""
             dtab_s = objDbfunctions.FunQry(" select IdSanad from soratVazyat1   where code_s =" & Val(TextBox1.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-            If dtab_s.Rows.Count > 0 Then
+            If dtab_s.Rows.Count > 0 AndAlso Val(dtab_s.Rows(0).Item("IdSanad").ToString) <> 0 Then
                 t4.Text = Val(dtab_s.Rows(0).Item("IdSanad").ToString)
             Else
                 t4.Text = ""

@@ -495,4 +495,85 @@ Public Class TreasuryTests
     Private Function SavedLines(table As String, y As Integer) As String()
         Return Query("select code_h,code_g,code_k,code_m,tadad,mab_bad,mab_pardakht from " & table & " where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray.Select(Function(v) If(TypeOf v Is Decimal OrElse TypeOf v Is Double, CDec(v).ToString("0"), v.ToString().Trim())))).ToArray()
     End Function
+
+    ' A contractor's statement (صورت وضعیت): its contract amount, its contractor picked with F1 and its
+    ' description (Enter) make it with its first line, which takes the contractor's account; the lines
+    ' inserted before it get a kind, an account code and a percent; Enter in the amount gives each its
+    ' share (expenses debit, deductions credit), the contractor's net is typed, and Save books it.
+    <Fact>
+    Public Sub ContractorStatementIsTypedAndBooked()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from soratVazyat1 where salmali=@y and code_dy='0'; delete from soratVazyat2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "پیمانکار ساختمان", 3, 1, 5)
+            Account(y, "هزینه ساختمان", 8, 3, 7)
+            Account(y, "بیمه پیمانکاران", 3, 2, 1)
+            Dim seen = ClickThrough(w.Item("صورتوضعیتToolStripMenuItem"),
+                Sub(f)
+                    Press(f, "NewToolStripButton")
+                    TypeIn(f, "TextBoxX4", "1000000")
+                    Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
+                    TypeIn(f, "TextBox3", "صورت وضعیت اول")
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    For Each line In {({"هزینه ها", "803007", "100"}), ({"بیمه", "302001", "5"})}
+                        g.CurrentCell = g.Rows(0).Cells(1)
+                        g.CurrentCell.Selected = True
+                        Press(f, "ToolStripMenuItem1")
+                        For c As Integer = 0 To 2
+                            g.CurrentCell = g.Rows(0).Cells({1, 2, 5}(c))
+                            Typing(g, line(c))
+                        Next
+                    Next
+                    Key(Ctl(Of Control)(f, "TextBoxX4"), Keys.Enter)
+                    g.CurrentCell = g.Rows(2).Cells(7)
+                    Typing(g, "950000")
+                    Press(f, "SaveToolStripButton")
+                End Sub,
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "3" AndAlso Bound(r, "code_m") = "5"),
+                Sub(v) Press(v, "NewToolStripButton"))
+            Dim head = Query("select IdSanad from soratVazyat1 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Assert.True(head.Rows.Count = 1 AndAlso Val(head.Rows(0)(0) & "") > 0, String.Join(" / ", seen))
+            Assert.Equal({"3-1-5:0:950000", "3-2-1:0:50000", "8-3-7:1000000:0"}, VoucherLines(y, CInt(head.Rows(0)(0)), "صورت وضعيت").OrderBy(Function(l) l).ToArray())
+        End Using
+    End Sub
+
+    ' The register of received cheques (دفتر اسناد دریافتنی) lists nothing until its filter (F3)
+    ' lists the cheques its conditions keep (a cheque-number range); "حذف فیلتر" lists them all again.
+    <Fact>
+    Public Sub ReceivedChequesRegisterListsAfterTheFilter()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim seen = ReceivedCheque(w, y)
+                Dim listed As New List(Of String)
+                seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Dim shown = Sub() listed.Add(String.Join("|", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Trim(r.Cells(4).Value & "") & ":" & Val(r.Cells(3).Value & ""))))
+                        shown()
+                        Key(f, Keys.F3)
+                        shown()
+                        Key(f, Keys.F3)
+                        shown()
+                        Press(f, "ToolStripButton1")
+                        shown()
+                    End Sub,
+                    Sub(flt) ChequeNumbers(flt, "123456", "123456"),
+                    Sub(flt) ChequeNumbers(flt, "200000", "300000")))
+                Assert.True(listed.Count = 4, String.Join(" / ", seen))
+                Assert.Equal({"", "123456:400000", "", "123456:400000"}, listed.ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The register's filter: a cheque-number range, then Show.
+    Private Sub ChequeNumbers(filter As Form, first As String, last As String)
+        TypeIn(filter, "t3", first)
+        TypeIn(filter, "t4", last)
+        Press(filter, "ToolStripButton1")
+    End Sub
 End Class
