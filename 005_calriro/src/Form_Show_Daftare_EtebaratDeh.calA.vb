@@ -15,7 +15,7 @@ Partial Public Class Form_Show_Daftare_EtebaratDeh
 
     ''' <summary>
     ''' As Form_Show_Daftare_Etebarat.print, with the filters of Form_Daftare_EtebaratDeh: the
-    ''' posted credit-ledger rows (daftar_atabarat) of the chosen account (all of group 8 when none
+    ''' posted credit-ledger rows (daftar_atabarat) of the chosen account (all of group CodeGHazine when none
     ''' is chosen), voucher number range and date range, with the approved budget of the account
     ''' (boje_kol) as boje_ersaliy.
     ''' </summary>
@@ -38,7 +38,7 @@ Partial Public Class Form_Show_Daftare_EtebaratDeh
             cmd.Parameters.AddWithValue("@t", f.code_t)
             cmd.Parameters.AddWithValue("@t2", f.code_t2)
         Else
-            account = " and code_g=8"
+            account = " and code_g=" & CodeGHazine
         End If
         Dim range As String = ""
         If Trim(f.TextBox1.Text) <> "" And Trim(f.TextBox2.Text) <> "" Then

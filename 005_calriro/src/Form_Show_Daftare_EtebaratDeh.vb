@@ -2,9 +2,9 @@ Option Compare Text
 ''' <summary>
 ''' Form_Show_Daftare_EtebaratDeh: the village's credit ledger (دفتر اعتبارات), as
 ''' Form_Show_Daftare_Etebarat shows the others' from Form_Daftare_Etebarat, under the conditions
-''' of Form_Daftare_EtebaratDeh (its account code_g..code_t2, or all expenses, group 8; its voucher
+''' of Form_Daftare_EtebaratDeh (its account code_g..code_t2, or all expenses, group CodeGHazine; its voucher
 ''' and date conditions s1/s2): the approved budget of the account (boje_kol), then each registered
-''' line (daftar_atabarat) with the amount spent (received, for revenue), what remains and the
+''' line (daftar_atabarat) with the amount spent (received, for revenue, group CodeGDaramad), what remains and the
 ''' share of the budget used. The voucher number is column 1, which the voucher windows read when a
 ''' row is opened (double click); print and print2 (its other part) print it.
 ''' </summary>
@@ -31,7 +31,7 @@ Partial Public Class Form_Show_Daftare_EtebaratDeh
 
     Public Sub db_show()
         Dim f As Form_Daftare_EtebaratDeh = Form_Daftare_EtebaratDeh
-        Dim account As String = " and code_g=8"
+        Dim account As String = " and code_g=" & CodeGHazine
         Dim v As New List(Of Object)
         If f.code_g > 0 Then
             account = " and code_g=@g and code_k=@k and code_m=@m and code_t=@t and code_t2=@t2"
@@ -44,7 +44,7 @@ Partial Public Class Form_Show_Daftare_EtebaratDeh
         Dim mande As Decimal = budget, used As Decimal = 0
         If budget <> 0 Then DataGridView1.Rows.Add(1, "", "", "مبلغ بودجه مصوب", budget, "", budget, 0)
         For Each r As DataRow In lines.Rows
-            Dim amount As Decimal = If(CInt(r("code_g")) = 7, CDec(r("mab_bas")) - CDec(r("mab_bad")), CDec(r("mab_bad")) - CDec(r("mab_bas")))
+            Dim amount As Decimal = If(CInt(r("code_g")) = CodeGDaramad, CDec(r("mab_bas")) - CDec(r("mab_bad")), CDec(r("mab_bad")) - CDec(r("mab_bas")))
             If amount = 0 Then Continue For
             used += amount
             mande -= amount

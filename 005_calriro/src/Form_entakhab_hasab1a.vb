@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Form_entakhab_hasab1a: picks an account of the year (hasab_kol). Opened by the village's credit
 ''' ledger (Form_Daftare_EtebaratDeh, while its noe is 1) it lists the accounts of the ledger kind
-''' chosen there (ComboBox1: revenue group 7, the service functions 8/1..8/3, all expenses 8), as
+''' chosen there (ComboBox1: revenue group CodeGDaramad, the service functions CodeGHazine/1..3, all expenses
+''' CodeGHazine; the main window sets 6 and 7 for a village), as
 ''' Form_entakhab_hasab_asli does for Form_Daftare_Etebarat, and hands the chosen one's code, name
 ''' and code_g..code_t2 back (double click, Enter or "انتخاب").
 ''' </summary>
@@ -30,7 +31,7 @@ Public Class Form_entakhab_hasab1a
 
     Private Sub Form_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         If Not (Form_Daftare_EtebaratDeh.Visible And Form_Daftare_EtebaratDeh.noe > 0) Then Exit Sub
-        Dim kinds() As String = {" and code_g=7", " and code_g=8 and code_k=1", " and code_g=8 and code_k=2", " and code_g=8 and code_k=3", " and code_g=8"}
+        Dim kinds() As String = {" and code_g=" & CodeGDaramad, " and code_g=" & CodeGHazine & " and code_k=1", " and code_g=" & CodeGHazine & " and code_k=2", " and code_g=" & CodeGHazine & " and code_k=3", " and code_g=" & CodeGHazine}
         Dim i As Integer = Form_Daftare_EtebaratDeh.ComboBox1.SelectedIndex
         Dim kind As String = If(i >= 0 And i < kinds.Length, kinds(i), kinds(4))
         DataGridView1.DataSource = ParamTable("select * from hasab_kol where (name_k<>'' and name_k is not null) and salmali=@salmali and " & UnitWhere & kind & " order by code_g,code_k,code_m,code_t,code_t2")

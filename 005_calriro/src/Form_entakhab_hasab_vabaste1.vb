@@ -33,7 +33,7 @@ Public Class Form_entakhab_hasab_vabaste1
     Private Sub Form_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Dim kind As String = ""
         If Form_Daftare_EtebaratDeh.Visible And Form_Daftare_EtebaratDeh.noe > 0 Then
-            Dim kinds() As String = {" and sanad2.code_g=7", " and sanad2.code_g=8 and sanad2.code_k=1", " and sanad2.code_g=8 and sanad2.code_k=2", " and sanad2.code_g=8 and sanad2.code_k=3", " and sanad2.code_g=8"}
+            Dim kinds() As String = {" and sanad2.code_g=" & CodeGDaramad, " and sanad2.code_g=" & CodeGHazine & " and sanad2.code_k=1", " and sanad2.code_g=" & CodeGHazine & " and sanad2.code_k=2", " and sanad2.code_g=" & CodeGHazine & " and sanad2.code_k=3", " and sanad2.code_g=" & CodeGHazine}
             Dim i As Integer = Form_Daftare_EtebaratDeh.ComboBox1.SelectedIndex
             kind = If(i >= 0 And i < kinds.Length, kinds(i), kinds(4))
         End If

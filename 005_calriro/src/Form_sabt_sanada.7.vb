@@ -183,9 +183,9 @@ Partial Public Class Form_sabt_sanada
                 End Try
             Next
         End If
-        ' Expense rows come from code_g '8' with a positive approved amount. They are posted on
+        ' Expense rows come from CodeGHazine with a positive approved amount. They are posted on
         ' the mab_bas side.
-        dt_budj = objDbfunctions.FunQry(" SELECT        code_g, code_k, code_m, code_t, code_t2, code_gv, code_zv, code_m1, code_m2, code_m3, mab_mosavab  FROM            budje_pishnahadi_hazinejariE where  mab_mosavab>0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & " and code_g='8' order by code_g,code_k,code_m,code_t, code_t2, code_gv, code_zv, code_m1, code_m2, code_m3 ", ClsFunction.DataType.DataTable)
+        dt_budj = objDbfunctions.FunQry(" SELECT        code_g, code_k, code_m, code_t, code_t2, code_gv, code_zv, code_m1, code_m2, code_m3, mab_mosavab  FROM            budje_pishnahadi_hazinejariE where  mab_mosavab>0 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & " and code_g='" & CodeGHazine & "' order by code_g,code_k,code_m,code_t, code_t2, code_gv, code_zv, code_m1, code_m2, code_m3 ", ClsFunction.DataType.DataTable)
         If dt_budj.Rows.Count > 0 Then
             For i = 0 To dt_budj.Rows.Count - 1
                 Try

@@ -177,7 +177,6 @@ Public Class JobTests
     <Fact>
     Public Sub VouchersAreRenumberedByDateWhileTheWaitWindowShows()
         Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'", args:={"@y", Year})
-        RenumberedByFensarosStart()
         SeedVoucher(910, 200)
         SeedVoucher(905, 100)
         Exec("update sanad1 set date_s='1403/03/01' where salmali=@y and code_s=905 and code_dy='0'", args:={"@y", Year})

@@ -171,7 +171,6 @@ Public Class PlaceholderFormTests
     Public Sub BlankVouchersAreInsertedAfterAVoucher()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            RenumberedByFensarosStart()
             Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
             For Each s In {1, 2, 3}
                 Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})
@@ -200,7 +199,6 @@ Public Class PlaceholderFormTests
     Public Sub VouchersAreRenumberedWithoutGaps()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            RenumberedByFensarosStart()
             Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
             For Each s In {1, 5, 9}
                 Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})

@@ -116,15 +116,6 @@ Module SignedIn
         Next
     End Sub
 
-    ''' <summary>sanad2.CodeSEtebar and daramadIRSabt, whose voucher numbers the renumbering moves too, are made by Fensaro's start (Frm_vorod's SetDatabase).</summary>
-    Sub RenumberedByFensarosStart()
-        If Not Query("select * from sanad2 where 1=0").Columns.Contains("CodeSEtebar") Then Exec("ALTER TABLE sanad2 ADD CodeSEtebar int NOT NULL DEFAULT(0)")
-        If IsDBNull(Query("select object_id('daramadIRSabt')").Rows(0)(0)) Then
-            Exec("CREATE TABLE [dbo].[daramadIRSabt]([IDNo] [float] NULL,[EDate] [datetime] NULL,[HNo] [float] NULL,[HName] [nvarchar](255) NULL,[Type] [float] NULL,[Amount] [float] NULL,[DType] [float] NULL,[DDate] [datetime] NULL,[DNo] [float] NULL,[RCode] [float] NULL,[Revenue_Name] [nvarchar](50) NULL,[ANo] [nvarchar](255) NULL,[Bank_name] [nvarchar](50) NULL,[Total] [float] NULL,[Descrip] [nvarchar](500) NULL,[RV0510] [nvarchar](255) NULL,[RV0511] [nvarchar](255) NULL,[code_dy] [nvarchar](10) NULL,[salmali] [int] NULL,[code_s] [int] NULL,[IdUser] [int] NULL)")
-            Exec("ALTER TABLE daramadIRSabt ADD NoeA int NOT NULL DEFAULT(2)")
-        End If
-    End Sub
-
     ''' <summary>The module's own instance of a form (My.Forms), the one its menus open and other forms read.</summary>
     Function DefaultForm(name As String) As Form
         Dim forms As Object = GetType(set_data).Assembly.GetType("calriro.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)

@@ -91,28 +91,28 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 8: the approved current expense of an account is typed into its related sub-group
-    ' (Form_Budget_M_Hazine_JariE99, column 11 of the approved expense window); registering the
-    ' approved budget issues its voucher, which credits the budget account of that expense.
+    ' Item 8: the approved current expense of a village's account (its expense group 7, a service
+    ' function, code_k 2: code_k 1 has no related level in a village) is typed into its related sub-group (Form_Budget_M_Hazine_JariE99, column 11 of the approved expense
+    ' window); registering the approved budget issues its voucher, which debits the approved revenue
+    ' (group 6) and credits the budget account of that expense.
     <Fact>
     Public Sub ApprovedBudgetVoucherCreditsTheTypedExpense()
         Dim kind As Integer = set_narmafzar.NoeMali
-        set_narmafzar.NoeMali = 1
         Try
-            Using w = AccountingWindow.Open()
+            Using w = Village()
                 Dim y As Integer = set_data.id_salmali
                 Clear(y)
                 Exec("delete from zirgroh_vabaste where salmali=@y and code_groh=8 and" & Unit, args:={"@y", y})
-                Account(y, "عوارض ساختمانی", 7, 1, 1, 1)
-                Account(y, "حقوق کارکنان", 8, 1, 1, 1, 1)
+                Account(y, "عوارض ساختمانی", 6, 1, 1, 1, 1)
+                Account(y, "حقوق کارکنان", 7, 2, 1, 1)
                 ' The registered proposal, the approved revenue and the related sub-group of the chart.
                 Exec("insert into budje_date (salmali,sabt_pishnahadi,code_a,code_sh,code_b,code_da,code_dy) values (@y,1," & Codes & ")", args:={"@y", y})
-                Exec("insert into budje_pishnahadi_daramad (salmali,code_g,code_k,code_m,code_t,code_t2,mab_boje_m,sahm_jari_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,1,1,0,3000000,100," & Codes & ")", args:={"@y", y})
-                Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,code_m1,code_m2,code_m3,name_m,code_boje,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,1,1,1,0,N'کارکنان رسمی','80121'," & Codes & ")", args:={"@y", y})
+                Exec("insert into budje_pishnahadi_daramad (salmali,code_g,code_k,code_m,code_t,code_t2,mab_boje_m,sahm_jari_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,6,1,1,1,1,3000000,100," & Codes & ")", args:={"@y", y})
+                Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,code_m1,code_m2,code_m3,name_m,code_boje,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,1,1,1,1,N'کارکنان رسمی','80111'," & Codes & ")", args:={"@y", y})
                 Dim seen = ClickThrough(w.Item("jariMosavab"),
                     Sub(f)
                         Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        Dim r = g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) Val(x.Cells(6).Value & "") = 8 AndAlso Val(x.Cells(10).Value & "") = 1)
+                        Dim r = g.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) Val(x.Cells(6).Value & "") = 7 AndAlso Val(x.Cells(7).Value & "") = 2)
                         If r Is Nothing Then Throw New Exception(String.Join(";", Rows(g).Select(Function(x) String.Join(" ", x))))
                         g.CurrentCell = r.Cells(11)
                         Raise(g, "OnClick", EventArgs.Empty)
@@ -123,13 +123,13 @@ Public Class VillageBudgetTests
                         Typing(g, "3000000")
                     End Sub)
                 seen.AddRange(ClickThrough(w.Item("Mosavabekolli"), Sub(f) Press(f, "ButtonSabt"), Sub(s) Press(s, "NewToolStripButton")))
-                Dim credit = Query("select code_g,code_k,code_m,code_t,mab_bas from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' and mab_bas>0", args:={"@y", y})
-                Dim got = String.Join(";", credit.Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray.Select(Function(v) CDec(v).ToString("0")))))
-                Assert.True(got = "6/4/1/1/3000000", got & " / " & String.Join(" / ", seen))
+                Dim lines = Query("select code_g,code_k,code_m,code_t,mab_bad,mab_bas from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' order by r", args:={"@y", y})
+                Dim got = String.Join(";", lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray.Select(Function(v) CDec(v).ToString("0")))))
+                Assert.True(got = "6/1/1/1/3000000/0;6/5/1/1/0/3000000", got & " / " & String.Join(" / ", seen))
                 Clear(y)
             End Using
         Finally
-            set_narmafzar.NoeMali = kind
+            LeaveVillage(kind)
         End Try
     End Sub
 
@@ -171,7 +171,8 @@ Public Class VillageBudgetTests
     End Sub
 
     ' Item 9: the village's credit ledger of a year from 1402 takes its account from the picker
-    ' ("انتخاب حساب", ButtonX5) and shows the approved budget and what was spent.
+    ' ("انتخاب حساب", ButtonX5) among the kind chosen, here its revenue (group 6), and shows the
+    ' approved budget and what was received.
     <Fact>
     Public Sub VillageCreditLedgerPicksItsAccount()
         Dim kind As Integer = set_narmafzar.NoeMali
@@ -180,18 +181,18 @@ Public Class VillageBudgetTests
                 Dim y As Integer = set_data.id_salmali
                 Clear(y)
                 Account(y, "صندوق", 1, 1, 1)
-                Account(y, "حقوق کارکنان", 8, 1, 1, 1)
+                Account(y, "عوارض ساختمانی", 6, 1, 1, 1)
                 Exec("insert into budje_date (salmali,sabt_mosavab,code_a,code_sh,code_b,code_da,code_dy) values (@y,1," & Codes & ")", args:={"@y", y})
-                Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,sabt_b,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,1,1,1,0,1000000,0,0,'801001001',1," & Codes & ")", args:={"@y", y})
-                Voucher(y, "حقوق", {"801001001", 8, 1, 1, 1, 250000, 0}, {"101001", 1, 1, 1, 0, 0, 250000})
+                Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,sabt_b,code_a,code_sh,code_b,code_da,code_dy) values (@y,6,1,1,1,0,1000000,0,0,'601001001',1," & Codes & ")", args:={"@y", y})
+                Voucher(y, "عوارض", {"101001", 1, 1, 1, 0, 250000, 0}, {"601001001", 6, 1, 1, 1, 0, 250000})
                 Dim listed As String = ""
                 Dim seen = ClickThrough(w.Item("ButtonItem6"),
                     Sub(f)
-                        Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                        Ctl(Of ComboBox)(f, "ComboBox1").SelectedIndex = 0
                         Press(f, "ButtonX5")
                         Press(f, "ToolStripButton3")
                     End Sub,
-                    Sub(p) Picking(p, "801001001"),
+                    Sub(p) Picking(p, "601001001"),
                     Sub(s) listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) r(1) & " " & Val(r(5)) & " " & Val(r(6)))))
                 Assert.True(listed = " 0 1000000;1 250000 750000", listed & " / " & String.Join(" / ", seen))
                 Clear(y)
@@ -201,38 +202,43 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 9: the monthly statistics of a village whose approved budget is kept in its budget
-    ' windows' table (budje_pishnahadi_hazinejari) compare that budget with what was spent.
+    ' Item 9: the monthly statistics of a village from its revenue head (group 6, approved in
+    ' budje_pishnahadi_daramad) to its expense head (group 7, approved in budje_pishnahadi_hazinejari)
+    ' compare each budget with what was received or spent.
     <Fact>
     Public Sub VillageStatisticsShowTheApprovedBudget()
         Dim kind As Integer = set_narmafzar.NoeMali
         Try
-            Using w = AccountingWindow.Open()
-                set_narmafzar.NoeMali = 3
+            Using w = Village()
                 Dim y As Integer = set_data.id_salmali
                 Clear(y)
                 Account(y, "صندوق", 1, 1, 1)
-                Account(y, "حقوق کارکنان", 8, 1, 1, 1)
-                Account(y, "حقوق و دستمزد", 8, 1)
-                Exec("insert into budje_pishnahadi_hazinejari (salmali,code_g,code_k,code_m,code_t,code_t2,mab_mosavab,code_a,code_sh,code_b,code_da,code_dy) values (@y,8,1,1,1,0,1000000," & Codes & ")", args:={"@y", y})
-                Voucher(y, "حقوق", {"801001001", 8, 1, 1, 1, 250000, 0}, {"101001", 1, 1, 1, 0, 0, 250000})
+                Account(y, "عوارض ساختمانی", 6, 1, 1, 1)
+                Account(y, "درآمد عوارض", 6, 1)
+                Account(y, "حقوق کارکنان", 7, 1, 1, 1)
+                Account(y, "حقوق و دستمزد", 7, 1)
+                Exec("insert into budje_pishnahadi_daramad (salmali,code_g,code_k,code_m,code_t,code_t2,mab_boje_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,6,1,1,1,0,2000000," & Codes & ")", args:={"@y", y})
+                Exec("insert into budje_pishnahadi_hazinejari (salmali,code_g,code_k,code_m,code_t,code_t2,mab_mosavab,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,1,1,0,1000000," & Codes & ")", args:={"@y", y})
+                Voucher(y, "عوارض و حقوق", {"101001", 1, 1, 1, 0, 500000, 0}, {"601001001", 6, 1, 1, 1, 0, 500000}, {"701001001", 7, 1, 1, 1, 250000, 0}, {"101001", 1, 1, 1, 0, 0, 250000})
                 Dim listed As String = ""
+                Dim head = Function(code As String) CType(Sub(p As Form) Choose(Ctl(Of DataGridView)(p, "DataGridView1"), Function(r) r.Cells(0).Value.ToString().Trim() = code), Action(Of Form))
                 Dim seen = ClickThrough(w.Item("ButtonItem13"),
                     Sub(f)
                         Ctl(Of ComboBox)(f, "ComboBox3").SelectedIndex = 15
                         Press(f, "ButtonX5")
+                        Press(f, "ButtonX1")
                         Press(f, "ToolStripButton3")
                     End Sub,
-                    Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView1"), Function(r) r.Cells(0).Value.ToString().Trim() = "801"),
+                    head("601"), head("701"),
                     Sub(s)
                         Press(s, "ButtonX1")
-                        listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) String.Join(" ", r.Take(6))))
+                        listed = String.Join(";", Rows(Ctl(Of DataGridView)(s, "DataGridView1")).Select(Function(r) String.Join(" ", r.Take(6))).OrderBy(Function(r) r))
                     End Sub)
-                Assert.True(listed = "801 حقوق و دستمزد 1000000 250000 750000 25.00", listed & " / " & String.Join(" / ", seen))
+                Assert.True(listed = "601 درآمد عوارض 2000000 500000 1500000 25.00;701 حقوق و دستمزد 1000000 250000 750000 25.00", listed & " / " & String.Join(" / ", seen))
                 Clear(y)
             End Using
         Finally
-            set_narmafzar.NoeMali = kind
+            LeaveVillage(kind)
         End Try
     End Sub
 
