@@ -265,7 +265,7 @@ Partial Public Class Frm_main
             ' cleanup. Text that is not numeric makes CDbl throw, and the catch exits the same
             ' way.
             If CDbl(Frm_vorod.t1.Text) = 110 Then
-                Application.Exit()
+                ExitOnce()
                 Exit Sub
             End If
 
@@ -292,11 +292,23 @@ Partial Public Class Frm_main
             End If
 
             ' Every path that reaches here, including an exception, ends the application.
-            Application.Exit()
+            ExitOnce()
         Catch ex As Exception
-            Application.Exit()
+            ExitOnce()
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Application.Exit, begun once: under Mono it raises this window's FormClosing again, whose
+    ''' call would begin it again without end (.NET does not begin an exit that is under way).
+    ''' </summary>
+    Private Sub ExitOnce()
+        Static exiting As Boolean
+        If exiting Then Exit Sub
+        exiting = True
+        Application.Exit()
+        exiting = False
     End Sub
 
 End Class

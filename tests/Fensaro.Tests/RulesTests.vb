@@ -227,25 +227,49 @@ Public Class BackupBranchTests
         End Try
     End Sub
 
+    ' Exit (خروج) of a company with a backup path writes the backup there, marks it done (Bakup 1,
+    ' the user's FrmFlag rows gone) and ends the program once: the exit closes the main window one
+    ' time (under Mono Application.Exit raises its FormClosing again) and the start's loop ends.
+    ' The program then starts again.
     <Fact>
-    Public Sub ClosingBacksUpToTheSettingsFolder()
+    Public Sub ExitBacksUpToTheSettingsFolderAndEndsOnce()
         SignedIn.Connect()
         Dim dir As String = "/tmp/fbk_" & Guid.NewGuid().ToString("N").Substring(0, 6)
         IO.Directory.CreateDirectory(dir)
-        JobsTests.SeedCompany(9402, "بستن", "FensaroCompany")
-        SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=1 where id=@p1", dir, 9402)
-        Dim chosen As Integer = modPublic.id_shercat
-        modPublic.id_shercat = 9402
-        Dim main As New Frm_main
+        Dim company As Integer = modPublic.id_shercat
+        Dim before As DataRow = SignedIn.Sql(set_data.con_Sys, "select PatchBakUp, BakupNoe from shercat where id=@p0", company).Rows(0)
+        SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=1 where id=@p1", dir, company)
+        Dim main As Frm_main = SignedIn.Main
+        Dim exits As Integer = 0
+        AddHandler main.FormClosing, Sub(o, e) If e.CloseReason = CloseReason.ApplicationExitCall Then exits += 1
+        Dim ended As Boolean = True
+        Dim hung As New Timer With {.Interval = 5000}
+        AddHandler hung.Tick, Sub()
+                                  ended = False
+                                  hung.Stop()
+                                  Application.ExitThread()
+                              End Sub
         Try
-            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() main.BakClose())
+            Dim shown As List(Of String) = SignedIn.Answering(DialogResult.OK, Sub() SignedIn.Press(SignedIn.Field(main, "ToolStripMenuItem16")))
+            ' The loop the start runs (Application.Run) ends on the quit the exit leaves it.
+            hung.Start()
+            Application.Run(New ApplicationContext)
+            hung.Stop()
+            Assert.True(ended, "the program did not end / " & String.Join(" / ", shown))
             Dim made() As String = IO.Directory.GetFiles(dir)
             Assert.True(made.Length = 1, String.Join(" / ", shown))
-            Assert.StartsWith("FullBakup_FensaroCompany_", IO.Path.GetFileName(made(0)))
+            Assert.StartsWith("FullBakup_" & SignedIn.CompanyDb & "_", IO.Path.GetFileName(made(0)))
+            Assert.True(CBool(JobsTests.SysValue("select Bakup from shercat where id=@p0", company)))
+            Assert.Null(JobsTests.SysValue("select FrmName from FrmFlag where CodeKarbar=@p0", 1))
+            Assert.Equal(1, exits)
+            Assert.True(main.IsDisposed)
         Finally
-            SignedIn.Sql(set_data.con_Sys, "delete from shercat where id=@p0", 9402)
-            modPublic.id_shercat = chosen
-            main.Dispose()
+            SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=@p1 where id=@p2", before(0), before(1), company)
+            ' The program starts again, its connections closed as a new run finds them.
+            set_data.con.Close()
+            SignedIn.Started = False
+            SignedIn.Connect()
+            SignedIn.Through(Of Frm_EP_Company1)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem2"), Sub(f) SignedIn.Choose(f, SignedIn.CompanyDb))
             IO.Directory.Delete(dir, True)
         End Try
     End Sub

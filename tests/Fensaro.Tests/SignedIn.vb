@@ -30,7 +30,8 @@ Module SignedIn
 
     ''' <summary>The database of the company the first call makes.</summary>
     Public Const CompanyDb As String = "TestVillage"
-    Private Started As Boolean
+    ''' <summary>False once the program has ended (its exit): the next Connect starts it again.</summary>
+    Friend Started As Boolean
 
     ''' <summary>The main window the sign-in shows (My.Forms names it Fensaro_Frm_main).</summary>
     ReadOnly Property Main As Frm_main
