@@ -5824,7 +5824,9 @@ GO
 -- the date it was received.
 CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
 SELECT d.sh_chek, d.sh_jari, d.mablag_chek, d.salmali, d.vaziat, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.date_chek, d.r,
-       d.name_bank AS name_h_bank, CAST(NULL AS nvarchar(200)) AS name_vabste_hesabentazami, d.date_daryaft,
+       d.name_bank AS name_h_bank,
+       (SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_groh = d.code_gv_h_a AND z.code_m = d.code_zv_h_a AND z.salmali = d.salmali AND z.code_a = d.code_a AND z.code_sh = d.code_sh
+           AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami, d.date_daryaft,
        d.name_bank AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
        d.id, d.code_d, d.noe_chek, d.shomare_parvand, d.saheb_chek, d.SharhChek
 FROM dbo.daryaft2 AS d
@@ -6467,11 +6469,15 @@ GO
 
 CREATE VIEW [dbo].[AddressAllShow] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [email],
-       CAST(NULL AS nvarchar(50)) AS [Mobile],
-       CAST(NULL AS nvarchar(200)) AS [name_shahr],
-       CAST(NULL AS nvarchar(50)) AS [tel]
+       z.email AS [email],
+       z.shomaretamas AS [Mobile],
+       z.shahr AS [name_shahr],
+       z.tel AS [tel],
+       z.fax AS [Fax],
+       z.Ostan AS [name_ostan]
 FROM dbo.[AddressAll] AS b
+     LEFT OUTER JOIN dbo.zirgroh_vabaste_Address AS z ON z.code_groh = b.v1 AND CAST(z.code_m AS nvarchar(50)) = b.v2 AND z.salmali = b.salmali AND z.code_a = b.code_a
+        AND z.code_sh = b.code_sh AND z.code_b = b.code_b AND z.code_da = b.code_da AND z.code_dy = b.code_dy AND ISNULL(z.code_m1, 0) = 0 AND ISNULL(z.code_m2, 0) = 0 AND ISNULL(z.code_m3, 0) = 0
 GO
 
 CREATE VIEW [dbo].[boje_aSho] AS
@@ -6508,15 +6514,20 @@ FROM dbo.[budje_pishnahadi_hazineomrani_amaliatproge] AS b
 GO
 
 CREATE VIEW [dbo].[code_hasabvabaste] AS
-SELECT b.*,
-       CAST(NULL AS int) AS [code_groh],
-       CAST(NULL AS int) AS [code_m1],
-       CAST(NULL AS int) AS [code_m2],
-       CAST(NULL AS int) AS [code_m3],
-       CAST(NULL AS nvarchar(50)) AS [gofl],
-       CAST(NULL AS nvarchar(200)) AS [name_groh],
-       (SELECT TOP (1) x.[name_h] FROM dbo.[dasta_chek] AS x WHERE x.[code_h] = b.[code_h] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h]
-FROM dbo.[code_hasab] AS b
+SELECT CAST(RTRIM(CAST(z.code_groh AS nvarchar(10))) + RTRIM(CAST(z.code_m AS nvarchar(10)))
+            + CASE WHEN ISNULL(z.code_m1, 0) > 0 THEN RTRIM(CAST(z.code_m1 AS nvarchar(10))) ELSE N'' END
+            + CASE WHEN ISNULL(z.code_m2, 0) > 0 THEN RTRIM(CAST(z.code_m2 AS nvarchar(10))) ELSE N'' END
+            + CASE WHEN ISNULL(z.code_m3, 0) > 0 THEN RTRIM(CAST(z.code_m3 AS nvarchar(10))) ELSE N'' END AS nvarchar(50)) AS code_h,
+       0 AS code_g, z.salmali, 0 AS code_k, z.code_m, 0 AS code_t, 0 AS code_t2, z.code_a, z.code_sh, z.code_b, z.code_da, z.code_dy,
+       z.name_m, N'' AS Bank_name, 0 AS RCode, 0 AS noe_vabaste,
+       z.code_groh AS [code_groh],
+       z.code_m1 AS [code_m1],
+       z.code_m2 AS [code_m2],
+       z.code_m3 AS [code_m3],
+       z.gofl AS [gofl],
+       (SELECT TOP (1) g.name_m FROM dbo.groh_vabaste AS g WHERE g.code_m = z.code_groh AND g.salmali = z.salmali AND g.code_a = z.code_a AND g.code_sh = z.code_sh AND g.code_b = z.code_b AND g.code_da = z.code_da AND g.code_dy = z.code_dy) AS [name_groh],
+       z.name_m AS [name_h]
+FROM dbo.zirgroh_vabaste AS z
 GO
 
 CREATE VIEW [dbo].[d_bigani_name_varde] AS
@@ -6550,14 +6561,14 @@ GO
 
 CREATE VIEW [dbo].[daryaft1_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
-       CAST(NULL AS nvarchar(200)) AS [name_daramad],
-       CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
-       CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
-       CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande]
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramad],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daryaftkonande] AND x.[code_k] = b.[code_k_daryaftkonande] AND x.[code_m] = b.[code_m_daryaftkonande] AND x.[code_t] = b.[code_t_daryaftkonande] AND x.[code_t2] = b.[code_t2_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daryaftkonande],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daramad] AND x.[code_m] = b.[code_zv_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_daramad],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daryaftkonande] AND x.[code_m] = b.[code_zv_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_daryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_daramad],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daryaftkonande] AND x.[code_k] = b.[code_k_daryaftkonande] AND x.[code_m] = b.[code_m_daryaftkonande] AND x.[code_t] = b.[code_t_daryaftkonande] AND x.[code_t2] = b.[code_t2_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_daryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daramad] AND x.[code_m] = b.[code_zv_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_zv_daramad],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daryaftkonande] AND x.[code_m] = b.[code_zv_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_zv_daryaftkonande]
 FROM dbo.[daryaft1] AS b
 GO
 
@@ -6582,8 +6593,8 @@ SELECT b.*,
        (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t2_daramad_r],
        (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t_daramad_r],
        (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_b] = b.[code_b] AND x.[code_d] = b.[code_d] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] AND x.[code_sh] = b.[code_sh] AND x.[salmali] = b.[salmali]) AS [code_zv_daramad],
-       CAST(NULL AS nvarchar(10)) AS [datetavafogi],
-       CAST(NULL AS nvarchar(50)) AS [mablag_chek_daramad_r],
+       (SELECT TOP (1) x.[datetavafogi] FROM dbo.[daryaft2tarikhtagir_show_max] AS x WHERE x.[id] = b.[id] AND x.[code_d] = b.[code_d] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy] ORDER BY x.[r] DESC) AS [datetavafogi],
+       (SELECT TOP (1) x.[mablag_chek] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [mablag_chek_daramad_r],
        (SELECT TOP (1) k.[name_b] + N' - ' + x.[fax] FROM dbo.[shobe] AS x LEFT JOIN dbo.[bank] AS k ON k.[code_b] = x.[code_b] AND k.[code_a] = x.[code_a] AND k.[code_dy] = x.[code_dy] WHERE x.[code] = b.[code_bank_shobe] AND x.[code_a] = b.[code_a] AND x.[code_dy] = b.[code_dy]) AS [name_bank_shobe],
        (SELECT TOP (1) c.[name_m] FROM dbo.[daryaft_daramad] AS x JOIN dbo.[code_hasab] AS c ON c.[code_g] = x.[code_g_daramad] AND c.[code_k] = x.[code_k_daramad] AND c.[code_m] = x.[code_m_daramad] AND c.[code_t] = x.[code_t_daramad] AND c.[code_t2] = x.[code_t2_daramad] AND c.[salmali] = x.[salmali] AND c.[code_dy] = x.[code_dy] WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_daramad_r],
        (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_h_a] AND x.[code_k] = b.[code_k_h_a] AND x.[code_m] = b.[code_m_h_a] AND x.[code_t] = b.[code_t_h_a] AND x.[code_t2] = b.[code_t2_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_h_a],
@@ -6649,10 +6660,10 @@ GO
 CREATE VIEW [dbo].[moshakhasat_bank_show] AS
 SELECT b.*,
        CAST(NULL AS nvarchar(500)) AS [adress],
-       CAST(NULL AS nvarchar(50)) AS [Expr1],
-       CAST(NULL AS nvarchar(50)) AS [Expr2],
+       b.[code_sh] AS [Expr1],
+       b.[code_b] AS [Expr2],
        CAST(NULL AS nvarchar(50)) AS [fax],
-       CAST(NULL AS nvarchar(200)) AS [name],
+       (SELECT TOP (1) x.[fax] FROM dbo.[shobe] AS x WHERE x.[code] = b.[code_shobe] AND x.[code_a] = b.[code_a] AND x.[code_sha] = b.[code_sh] AND x.[code_b1] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name],
        (SELECT TOP (1) x.[name_b] FROM dbo.[bakhsh] AS x WHERE x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b]) AS [name_b],
        CAST(NULL AS nvarchar(50)) AS [tel]
 FROM dbo.[moshakhasat_bank] AS b
@@ -6660,20 +6671,20 @@ GO
 
 CREATE VIEW [dbo].[nagde_vagozari_bank_max] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_h_bank],
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
-       CAST(NULL AS nvarchar(200)) AS [name_h_bank],
-       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_bankr] AND x.[code_k] = b.[code_k_bankr] AND x.[code_m] = b.[code_m_bankr] AND x.[code_t] = b.[code_t_bankr] AND x.[code_t2] = b.[code_t2_bankr] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_bank],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramd],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_bankr] AND x.[code_k] = b.[code_k_bankr] AND x.[code_m] = b.[code_m_bankr] AND x.[code_t] = b.[code_t_bankr] AND x.[code_t2] = b.[code_t2_bankr] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_bank],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_daramad]
 FROM dbo.[nagde_vagozari_bank] AS b
 GO
 
 -- The bank lines of a cashing or deposit (one per income line of a cheque) with that income line's amount.
 CREATE VIEW [dbo].[nagde_vagozari_bank_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramd],
        (SELECT SUM(x.mablag_chek) FROM dbo.daryaft_daramad AS x WHERE x.id = b.id AND x.salmali = b.salmali AND x.code_dy = b.code_dy AND x.code_g_daramad = b.code_g_daramad
          AND x.code_k_daramad = b.code_k_daramad AND x.code_m_daramad = b.code_m_daramad AND x.code_t_daramad = b.code_t_daramad AND x.code_t2_daramad = b.code_t2_daramad) AS [mablag_chek],
-       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_daramad]
 FROM dbo.[nagde_vagozari_bank] AS b
 GO
 
@@ -7120,15 +7131,15 @@ GO
 
 CREATE VIEW [dbo].[pardakht1_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_h_daryaftkonande],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daramad],
-       CAST(NULL AS nvarchar(50)) AS [code_h_zv_daryaftkonande],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramad],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daryaftkonande] AND x.[code_k] = b.[code_k_daryaftkonande] AND x.[code_m] = b.[code_m_daryaftkonande] AND x.[code_t] = b.[code_t_daryaftkonande] AND x.[code_t2] = b.[code_t2_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daryaftkonande],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daramad] AND x.[code_m] = b.[code_zv_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_daramad],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daryaftkonande] AND x.[code_m] = b.[code_zv_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [kolbadahi],
-       CAST(NULL AS nvarchar(200)) AS [name_daramad],
-       CAST(NULL AS nvarchar(200)) AS [name_daryaftkonande],
-       CAST(NULL AS nvarchar(200)) AS [name_zv_daramad],
-       CAST(NULL AS nvarchar(200)) AS [name_zv_daryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_daramad],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daryaftkonande] AND x.[code_k] = b.[code_k_daryaftkonande] AND x.[code_m] = b.[code_m_daryaftkonande] AND x.[code_t] = b.[code_t_daryaftkonande] AND x.[code_t2] = b.[code_t2_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_daryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daramad] AND x.[code_m] = b.[code_zv_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_zv_daramad],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daryaftkonande] AND x.[code_m] = b.[code_zv_daryaftkonande] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_zv_daryaftkonande],
        CAST(NULL AS nvarchar(50)) AS [sh_phish1],
        CAST(NULL AS nvarchar(50)) AS [shomare_parvand1],
        CAST(NULL AS nvarchar(50)) AS [tasgit]
@@ -7137,15 +7148,27 @@ GO
 
 CREATE VIEW [dbo].[pardakht_daramad_max] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_h_daramd],
-       CAST(NULL AS nvarchar(50)) AS [CodeVabaste],
-       CAST(NULL AS nvarchar(200)) AS [name_h_daramad]
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_daramd],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_daramad] AND x.[code_m] = b.[code_zv_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [CodeVabaste],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_daramad] AND x.[code_k] = b.[code_k_daramad] AND x.[code_m] = b.[code_m_daramad] AND x.[code_t] = b.[code_t_daramad] AND x.[code_t2] = b.[code_t2_daramad] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_daramad]
 FROM dbo.[pardakht_daramad] AS b
 GO
 
 CREATE VIEW [dbo].[pardakht_show] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [code_g_daramad_r]
+       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_g_daramad_r],
+       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_k_daramad_r],
+       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_m_daramad_r],
+       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t_daramad_r],
+       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_t2_daramad_r],
+       (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_gv_daramad_r],
+       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[pardakht_daramad] AS x WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_zv_daramad_r],
+       (SELECT TOP (1) c.[name_m] FROM dbo.[pardakht_daramad] AS x JOIN dbo.[code_hasab] AS c ON c.[code_g] = x.[code_g_daramad] AND c.[code_k] = x.[code_k_daramad] AND c.[code_m] = x.[code_m_daramad] AND c.[code_t] = x.[code_t_daramad] AND c.[code_t2] = x.[code_t2_daramad] AND c.[salmali] = x.[salmali] AND c.[code_dy] = x.[code_dy] WHERE x.[id] = b.[id] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [namedaramad_r],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_h_a] AND x.[code_k] = b.[code_k_h_a] AND x.[code_m] = b.[code_m_h_a] AND x.[code_t] = b.[code_t_h_a] AND x.[code_t2] = b.[code_t2_h_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_h_a],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_t_a] AND x.[code_k] = b.[code_k_t_a] AND x.[code_m] = b.[code_m_t_a] AND x.[code_t] = b.[code_t_t_a] AND x.[code_t2] = b.[code_t2_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_t_a],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = b.[code_g_t_a] AND x.[code_k] = b.[code_k_t_a] AND x.[code_m] = b.[code_m_t_a] AND x.[code_t] = b.[code_t_t_a] AND x.[code_t2] = b.[code_t2_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_t_a],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_t_a] AND x.[code_m] = b.[code_zv_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [code_h_zv_t_a],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = b.[code_gv_t_a] AND x.[code_m] = b.[code_zv_t_a] AND x.[salmali] = b.[salmali] AND x.[code_a] = b.[code_a] AND x.[code_sh] = b.[code_sh] AND x.[code_b] = b.[code_b] AND x.[code_da] = b.[code_da] AND x.[code_dy] = b.[code_dy]) AS [name_h_zv_t_a]
 FROM dbo.[pardakht2] AS b
 GO
 
@@ -7209,54 +7232,64 @@ GO
 
 CREATE VIEW [dbo].[View_Khanevar_AvalDore] AS
 SELECT b.*,
-       CAST(NULL AS smallint) AS [Avarez],
-       CAST(NULL AS nvarchar(50)) AS [Bedehi],
-       CAST(NULL AS nvarchar(10)) AS [DateDaryaft],
+       v.Avarez AS [Avarez],
+       v.Bedehi AS [Bedehi],
+       v.DateDaryaft AS [DateDaryaft],
        CAST(NULL AS nvarchar(200)) AS [LastName],
        CAST(NULL AS nvarchar(200)) AS [name],
-       CAST(NULL AS nvarchar(50)) AS [Talab]
+       v.Talab AS [Talab]
 FROM dbo.[View_Khanevar] AS b
+     INNER JOIN dbo.Table_AR_Avaledore AS v ON v.name = b.id AND v.LastName = b.CodeKhanevar AND v.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[View_Khanevar_Parvane] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [IdParvane]
+       p.id AS [IdParvane]
 FROM dbo.[View_Khanevar] AS b
+     INNER JOIN dbo.Table_ER_Parvane AS p ON p.name = CAST(b.id AS nvarchar(200)) AND p.LastName = CAST(b.CodeKhanevar AS nvarchar(200)) AND p.code_dy = b.code_dy
 GO
 
 CREATE VIEW [dbo].[View_Khanevar_RizMohasebat] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(50)) AS [BedehiGabli],
-       CAST(NULL AS nvarchar(10)) AS [DateDaryaft],
-       CAST(NULL AS nvarchar(10)) AS [DateMohasebe],
-       CAST(NULL AS numeric(18, 0)) AS [IdAvarez],
-       CAST(NULL AS int) AS [IdGabz],
-       CAST(NULL AS int) AS [IdMohasebe],
-       CAST(NULL AS int) AS [IdRiz],
+       z.BedehiGabli AS [BedehiGabli],
+       z.DateDaryaft AS [DateDaryaft],
+       m.DateMohasebe AS [DateMohasebe],
+       m.IdAvarez AS [IdAvarez],
+       z.IdGabz AS [IdGabz],
+       z.IdMohasebe AS [IdMohasebe],
+       z.Id AS [IdRiz],
        CAST(NULL AS nvarchar(200)) AS [LastName],
-       CAST(NULL AS nvarchar(50)) AS [MablaghAvarez],
-       CAST(NULL AS nvarchar(50)) AS [Moavaghe],
+       z.MablaghAvarez AS [MablaghAvarez],
+       z.Moavaghe AS [Moavaghe],
        CAST(NULL AS nvarchar(200)) AS [name],
-       CAST(NULL AS numeric(15, 2)) AS [Takhfif],
-       CAST(NULL AS nvarchar(50)) AS [TalabGabli]
+       z.Takhfif AS [Takhfif],
+       z.TalabGabli AS [TalabGabli]
 FROM dbo.[View_Khanevar] AS b
+     INNER JOIN dbo.Table_AR_Mohasebe_ZirList AS z ON z.IdAfrad = b.id AND z.IdKanevar = b.CodeKhanevar AND z.code_dy = b.code_dy
+     LEFT OUTER JOIN dbo.Table_AR_Mohasebe AS m ON m.id = z.IdMohasebe AND m.code_dy = z.code_dy
 GO
 
 CREATE VIEW [dbo].[View_Khanevar_Zamin_AmKh_AmOm] AS
 SELECT b.*,
-       CAST(NULL AS nvarchar(500)) AS [AddressZamin],
-       CAST(NULL AS nvarchar(50)) AS [CodeAmKh],
-       CAST(NULL AS int) AS [IdFard],
-       CAST(NULL AS nvarchar(50)) AS [MasahatArseZ],
-       CAST(NULL AS nvarchar(50)) AS [MasahatAyanZ],
-       CAST(NULL AS nvarchar(50)) AS [parvaneDarad]
+       z.Address AS [AddressZamin],
+       a.id AS [CodeAmKh],
+       b.id AS [IdFard],
+       z.Masahat AS [MasahatArseZ],
+       a.MasahatAyanZ AS [MasahatAyanZ],
+       CAST(NULL AS nvarchar(50)) AS [parvaneDarad],
+       z.id AS [CodeZamin]
 FROM dbo.[View_Khanevar] AS b
+     INNER JOIN dbo.Table_ER_Zamin AS z ON z.name = CAST(b.id AS nvarchar(200)) AND z.LastName = CAST(b.CodeKhanevar AS nvarchar(200)) AND z.code_dy = b.code_dy
+     INNER JOIN dbo.Table_ER_Amaken_Kh AS a ON a.LastNameMalek = CAST(z.id AS nvarchar(200)) AND a.code_dy = z.code_dy
 GO
 
 CREATE VIEW [dbo].[View_Khanevar_Zamin_AmOm] AS
 SELECT b.*,
-       CAST(NULL AS int) AS [IdAm]
+       a.id AS [IdAm],
+       z.id AS [CodeZamin]
 FROM dbo.[View_Khanevar] AS b
+     INNER JOIN dbo.Table_ER_Zamin AS z ON z.name = CAST(b.id AS nvarchar(200)) AND z.LastName = CAST(b.CodeKhanevar AS nvarchar(200)) AND z.code_dy = b.code_dy
+     INNER JOIN dbo.Table_ER_Amaken_Om AS a ON a.LastNameMalek = CAST(z.id AS nvarchar(200)) AND a.code_dy = z.code_dy
 GO
 
 -- One line per cheque of a collection, bounce or return document: the document, the cheque's id and amount.

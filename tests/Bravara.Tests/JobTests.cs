@@ -317,8 +317,7 @@ public partial class JobTests
     /// </summary>
     static void GroupRun(Frm_main1 main)
     {
-        People(main);
-        Levies(main);
+        OpeningBalances(main);
         if (Sql("select * from Table_AR_Mohasebe where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
         Command(main, "buttonCommand30");
         var form = Tab<Frm_AR_Mohasebea>(main);
@@ -334,13 +333,14 @@ public partial class JobTests
         Click(form, "MohasebeButton");
     }
 
-    // J11: a group run of the refuse levy for the village's three residents.
+    // J11: a group run of the refuse levy for the village's three residents; the resident with an
+    // unpaid opening balance of that levy (J14) carries it on his bill.
     [Fact]
     public void GroupLevyRunBillsEveryResident()
     {
         InMain(GroupRun);
-        Assert.Equal(new[] { "1 1 150000", "1 2 150000", "2 1 150000" },
-            Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
+        Assert.Equal(new[] { "1 1 150000 0", "1 2 150000 0", "2 1 150000 50000" },
+            Rows("select z.IdKanevar, z.IdAfrad, z.MablaghAvarez, z.BedehiGabli from Table_AR_Mohasebe_ZirList z join Table_AR_Mohasebe m on m.Id=z.IdMohasebe and m.code_dy=z.code_dy join Table_AR_M_Avarez a on a.Id=m.IdAvarez and a.code_dy=m.code_dy where z.code_dy=@p0 and a.Name=N'عوارض زباله' order by z.IdKanevar, z.IdAfrad", RegisteredVillage.CodeDy));
     }
 }
 
@@ -410,31 +410,35 @@ public partial class JobTests
         Invoke(grid, "OnCellEndEdit", new DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex));
     }
 
+    /// <summary>Two opening balances of a resident (refuse and fence levies), typed into the grid (J14), once.</summary>
+    static void OpeningBalances(Frm_main1 main)
+    {
+        People(main);
+        Levies(main);
+        if (Sql("select * from Table_AR_Avaledore where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
+        Command(main, "buttonCommand50");
+        var form = Tab<Frm_AR_Avaledore>(main);
+        var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+        Type(form, "TDate", "1403/01/01");
+        Invoke(Field<Control>(form, "TDate"), "OnKeyDown", new KeyEventArgs(Keys.Enter));
+        foreach (var (levy, talab) in new[] { ("زباله", "50000"), ("حصار", "70000") })
+        {
+            grid.Row = grid.RowCount - 1;
+            TypeCell(grid, 1, "کریمی");
+            TypeCell(grid, 3, levy);
+            grid.CurrentColumn = grid.RootTable.Columns[4];
+            TypeCell(grid, 4, talab);
+            grid.CurrentColumn = grid.RootTable.Columns[7];
+            Invoke(grid, "OnKeyDown", new KeyEventArgs(Keys.Enter));
+        }
+        Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+    }
+
     // J14: two opening balances of a resident (refuse and fence levies), typed into the grid.
     [Fact]
     public void OpeningBalancesAreEnteredInTheGrid()
     {
-        InMain(main =>
-        {
-            People(main);
-            Levies(main);
-            Command(main, "buttonCommand50");
-            var form = Tab<Frm_AR_Avaledore>(main);
-            var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
-            Type(form, "TDate", "1403/01/01");
-            Invoke(Field<Control>(form, "TDate"), "OnKeyDown", new KeyEventArgs(Keys.Enter));
-            foreach (var (levy, talab) in new[] { ("زباله", "50000"), ("حصار", "70000") })
-            {
-                grid.Row = grid.RowCount - 1;
-                TypeCell(grid, 1, "کریمی");
-                TypeCell(grid, 3, levy);
-                grid.CurrentColumn = grid.RootTable.Columns[4];
-                TypeCell(grid, 4, talab);
-                grid.CurrentColumn = grid.RootTable.Columns[7];
-                Invoke(grid, "OnKeyDown", new KeyEventArgs(Keys.Enter));
-            }
-            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
-        });
+        InMain(OpeningBalances);
         Assert.Equal(new[] { "2 1 عوارض زباله 50000", "2 1 عوارض حصار کشی و دیوار کشی 70000" },
             Rows("select o.LastName, o.Name, a.Name, o.Talab from Table_AR_Avaledore o join Table_AR_M_Avarez a on a.Id=o.Avarez and a.code_dy=o.code_dy where o.code_dy=@p0 order by o.Id", RegisteredVillage.CodeDy));
     }

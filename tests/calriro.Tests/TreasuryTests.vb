@@ -51,6 +51,7 @@ Public Class TreasuryTests
                 If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
                 Account(y, "بانک ملی", 1, 11, 2, 1)
                 Account(y, "لوازم اداری", 8, 3, 9)
+                Dim shown As String = ""
                 Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
                     Sub(f)
                         Try
@@ -61,6 +62,13 @@ Public Class TreasuryTests
                             Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Press(f, "SaveToolStripButton")
+                            ' Opened again by its number, it shows both accounts' codes and names.
+                            Dim saved = Query("select code_d from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                            If saved.Rows.Count = 1 Then
+                                TypeIn(f, "t1", "")
+                                TypeIn(f, "t1", saved.Rows(0)(0).ToString())
+                                shown = String.Join(":", {"t5", "t6", "t9", "t10"}.Select(Function(n) Trim(Ctl(Of Control)(f, n).Text)))
+                            End If
                         Finally
                             ' An unsaved payment refuses to close: it is deleted (F5) as a person leaves it.
                             If Trim(Ctl(Of Control)(f, "t4").Text) = "" Then Press(f, "ToolStripButton1")
@@ -74,6 +82,7 @@ Public Class TreasuryTests
                 Assert.Equal({"300000", "1", "11", "2", "1", "8", "3", "9", "خرید لوازم"}, head.Rows(0).ItemArray.Take(9).Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
                 Dim lines = Query("select mab_bad, mab_bas, code_g, code_k, code_m, code_t from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
                 Assert.Equal({"8-3-9-0:300000:0", "1-11-2-1:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Skip(2).Select(Function(c) Val(c.ToString()))) & ":" & CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")).ToArray())
+                Assert.Equal("111002001:بانک ملی:803009:لوازم اداری", shown)
             End Using
         Finally
             set_narmafzar.system_daryaft = False
