@@ -7172,11 +7172,25 @@ SELECT b.*,
 FROM dbo.[pardakht2] AS b
 GO
 
+-- The payment cheques (pardakht2) that the cheque operations window (Form_Kh_PardakhtAmaliyat) lists
+-- and totals, one row per cheque and operation (PardakhtAmaliyat2) that holds it, with that operation's
+-- header (PardakhtAmaliyat1) in its columns' order, then the cheque: the payer (the h_a account), the
+-- recipient (t_a) and his linked account, codes and names.
 CREATE VIEW [dbo].[PardakhtAmaliyat_show] AS
-SELECT b.*,
-       CAST(NULL AS nvarchar(10)) AS [date_chek],
-       CAST(NULL AS numeric(15, 0)) AS [mablag_chek]
-FROM dbo.[PardakhtAmaliyat1] AS b
+SELECT c.salmali, a.code, h.[Date], h.sharh, h.vosol, c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy, h.code_s, h.flag, h.Sabt,
+       c.date_chek AS [date_chek],
+       c.mablag_chek AS [mablag_chek],
+       c.r, c.sh_chek, c.darvach AS Darvach, a.entakhab, c.id AS id_chek, c.vaziat, a.vaziatgabli, c.vaziat_farsi, a.vaziatgabliF,
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = c.[code_g_h_a] AND x.[code_k] = c.[code_k_h_a] AND x.[code_m] = c.[code_m_h_a] AND x.[code_t] = c.[code_t_h_a] AND x.[code_t2] = c.[code_t2_h_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [code_hpardakhtkonade],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = c.[code_g_h_a] AND x.[code_k] = c.[code_k_h_a] AND x.[code_m] = c.[code_m_h_a] AND x.[code_t] = c.[code_t_h_a] AND x.[code_t2] = c.[code_t2_h_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [name_hpardakhtkonade],
+       (SELECT TOP (1) x.[code_h] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = c.[code_g_t_a] AND x.[code_k] = c.[code_k_t_a] AND x.[code_m] = c.[code_m_t_a] AND x.[code_t] = c.[code_t_t_a] AND x.[code_t2] = c.[code_t2_t_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [code_hdaryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[code_hasab] AS x WHERE x.[code_g] = c.[code_g_t_a] AND x.[code_k] = c.[code_k_t_a] AND x.[code_m] = c.[code_m_t_a] AND x.[code_t] = c.[code_t_t_a] AND x.[code_t2] = c.[code_t2_t_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [name_hdaryaftkonande],
+       (SELECT TOP (1) CAST(x.[code_groh] AS nvarchar(10)) + CAST(x.[code_m] AS nvarchar(10)) FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = c.[code_gv_t_a] AND x.[code_m] = c.[code_zv_t_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [code_hvdaryaftkonande],
+       (SELECT TOP (1) x.[name_m] FROM dbo.[zirgroh_vabaste] AS x WHERE x.[code_groh] = c.[code_gv_t_a] AND x.[code_m] = c.[code_zv_t_a] AND x.[salmali] = c.[salmali] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [name_vhdaryaftkonande],
+       c.code_g_t_a, c.code_k_t_a, c.code_m_t_a, c.code_t_t_a, c.code_t2_t_a, c.code_gv_t_a, c.code_zv_t_a, c.code_m1_t_a, c.code_m2_t_a, c.code_m3_t_a
+FROM dbo.pardakht2 AS c
+     LEFT OUTER JOIN dbo.PardakhtAmaliyat2 AS a ON a.id_chek = c.id AND a.salmali = c.salmali AND a.code_a = c.code_a AND a.code_sh = c.code_sh AND a.code_b = c.code_b AND a.code_da = c.code_da AND a.code_dy = c.code_dy
+     LEFT OUTER JOIN dbo.PardakhtAmaliyat1 AS h ON h.code = a.code AND h.salmali = a.salmali AND h.code_a = a.code_a AND h.code_sh = a.code_sh AND h.code_b = a.code_b AND h.code_da = a.code_da AND h.code_dy = a.code_dy
 GO
 
 CREATE VIEW [dbo].[sanad2show] AS

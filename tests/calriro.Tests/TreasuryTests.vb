@@ -46,7 +46,7 @@ Public Class TreasuryTests
         Try
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
-                Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'; delete from pardakht2 where salmali=@y and code_dy='0'", args:={"@y", y})
                 ' The year's settings row, which the fiscal-year window makes with the year.
                 If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
                 Account(y, "بانک ملی", 1, 11, 2, 1)
@@ -83,6 +83,64 @@ Public Class TreasuryTests
                 Dim lines = Query("select mab_bad, mab_bas, code_g, code_k, code_m, code_t from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
                 Assert.Equal({"8-3-9-0:300000:0", "1-11-2-1:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Skip(2).Select(Function(c) Val(c.ToString()))) & ":" & CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")).ToArray())
                 Assert.Equal("111002001:بانک ملی:803009:لوازم اداری", shown)
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' A payment partly by cheque (the grid's new row, its amount, number and date typed) is saved; the
+    ' cheque then waits for cashing:
+    ' the payment cheques' operations window (پاس), loaded, lists it with its payer and recipient.
+    <Fact>
+    Public Sub IssuedChequeIsListedForCashing()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'; delete from pardakht2 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat1 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Account(y, "لوازم اداری", 8, 3, 9)
+                ' The payment cheques' default accounts (the defaults window's rows 33, 35 and 36).
+                Exec("delete from pish_farz where salmali=@y and r in (33,35,36) and code_dy='0'", args:={"@y", y})
+                For Each d In {({"33", "اسناد پرداختنی", "2", "12", "1"}), ({"35", "اسناد پرداختنی انتظامی", "9", "17", "1"}), ({"36", "طرف اسناد پرداختنی", "9", "18", "1"})}
+                    Account(y, d(1), CInt(d(2)), CInt(d(3)), CInt(d(4)))
+                    Exec("insert into pish_farz (salmali,r,name_h,code_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,@h,@g,@k,@m,0,0,'0','0','0','0','0')",
+                         args:={"@y", y, "@r", CInt(d(0)), "@n", d(1), "@h", d(2) & d(3) & "00" & d(4), "@g", CInt(d(2)), "@k", CInt(d(3)), "@m", CInt(d(4))})
+                Next
+                Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
+                    Sub(f)
+                        Try
+                            TypeIn(f, "t15", "خرید لوازم")
+                            Ctl(Of CheckBox)(f, "ch1").Checked = True
+                            TypeIn(f, "t13", "100000")
+                            Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                            Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Press(f, "ToolStripMenuItem5")
+                            Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                            For Each cell In {({3, "200000"}), ({4, "777"}), ({5, ThisShamsiYear & "/12/01"})}
+                                g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
+                                Typing(g, CStr(cell(1)))
+                            Next
+                            Press(f, "SaveToolStripButton")
+                        Finally
+                            If Trim(Ctl(Of Control)(f, "t4").Text) = "" Then Press(f, "ToolStripButton1")
+                        End Try
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(p) Picking(p, "803009"),
+                    Sub(v) Press(v, "NewToolStripButton"))
+                Dim listed As List(Of String()) = Nothing
+                seen.AddRange(ClickThrough(w.Item("تعریفشرکتToolStripMenuItem"),
+                    Sub(f)
+                        Press(f, "ButtonX1")
+                        listed = Rows(Ctl(Of DataGridView)(f, "DataGridView1"))
+                    End Sub))
+                Assert.True(listed IsNot Nothing AndAlso listed.Count = 1, String.Join(" / ", seen))
+                Assert.Equal({"200000", "777", ThisShamsiYear & "/12/01", "111002001", "803009", "بانک ملی", "لوازم اداری"},
+                             {1, 2, 3, 7, 8, 15, 16}.Select(Function(i) listed(0)(i)).ToArray())
             End Using
         Finally
             set_narmafzar.system_daryaft = False
