@@ -267,6 +267,7 @@ Public Class BackupBranchTests
             SignedIn.Sql(set_data.con_Sys, "update shercat set PatchBakUp=@p0, BakupNoe=@p1 where id=@p2", before(0), before(1), company)
             ' The program starts again, its connections closed as a new run finds them.
             set_data.con.Close()
+            modPublic.conRAD.Close()
             SignedIn.Started = False
             SignedIn.Connect()
             SignedIn.Through(Of Frm_EP_Company1)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem2"), Sub(f) SignedIn.Choose(f, SignedIn.CompanyDb))
