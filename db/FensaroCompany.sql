@@ -6704,12 +6704,14 @@ GO
 -- 2 deposit (debit the cheques at the banks, credit their contra account; the deposit reverses the cashbox
 -- pair from the cheque's own accounts); and those a document (code) holds, ticked, noe_nomayesh 3, with the
 -- accounts, earlier status and line (id_r) it stored and its bank. r_d is the receipt's line.
+-- Each pair carries the cheque's related parties as its receipt booked them (code_gv/zv_h_a on the
+-- cheques' side, _t_a on the contra side).
 CREATE VIEW [dbo].[dg_nagde_vagozari_daryafty_bank_show] AS
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r AS r_d, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
        d.name_bank AS name_bank_shobe, 0 AS code, 1 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
        CAST(NULL AS nvarchar(50)) AS code_h_bankr, CAST(NULL AS nvarchar(200)) AS name_h_bankr, 0 AS code_g_bankr, 0 AS code_k_bankr, 0 AS code_m_bankr, 0 AS code_t_bankr, 0 AS code_t2_bankr,
-       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
-       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, d.code_gv_t_a AS code_gv_bad, d.code_zv_t_a AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, d.code_gv_h_a AS code_gv_bas, d.code_zv_h_a AS code_zv_bas,
        hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
        CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas,
        0 AS code_g_daramad_r, 0 AS code_k_daramad_r, 0 AS code_m_daramad_r, 0 AS code_t_daramad_r, 0 AS code_t2_daramad_r
@@ -6725,8 +6727,8 @@ UNION ALL
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.code_d, d.r AS r_d, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari,
        d.name_bank AS name_bank_shobe, 0 AS code, 2 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, 0 AS id_r, d.vaziat AS vaziatgabi, d.vaziat_farsi,
        CAST(NULL AS nvarchar(50)) AS code_h_bankr, CAST(NULL AS nvarchar(200)) AS name_h_bankr, 0 AS code_g_bankr, 0 AS code_k_bankr, 0 AS code_m_bankr, 0 AS code_t_bankr, 0 AS code_t2_bankr,
-       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
-       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, d.code_gv_h_a AS code_gv_bad, d.code_zv_h_a AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, d.code_gv_t_a AS code_gv_bas, d.code_zv_t_a AS code_zv_bas,
        hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
        CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas,
        0 AS code_g_daramad_r, 0 AS code_k_daramad_r, 0 AS code_m_daramad_r, 0 AS code_t_daramad_r, 0 AS code_t2_daramad_r
@@ -6759,12 +6761,14 @@ GO
 -- noe_nomayesh 1 collection (the banks' cheque pair reversed), 2 bounce (the bounced cheques' pair),
 -- 4 back to the cashbox (the cashbox pair); and those a document (code) holds, ticked, noe_nomayesh 3,
 -- with the bank, accounts, earlier status and deposit line (IdNagde) it stored.
+-- Each pair carries the cheque's related parties as its receipt booked them (code_gv/zv_h_a on the
+-- cheques' side, _t_a on the contra side).
 CREATE VIEW [dbo].[dg_vosol_bargashti_show] AS
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
        0 AS code, 1 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
        d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
-       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
-       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, d.code_gv_t_a AS code_gv_bad, d.code_zv_t_a AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, d.code_gv_h_a AS code_gv_bas, d.code_zv_h_a AS code_zv_bas,
        hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
        CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
 FROM dbo.daryaft2 AS d
@@ -6778,8 +6782,8 @@ UNION ALL
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
        0 AS code, 2 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
        d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
-       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
-       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, d.code_gv_h_a AS code_gv_bad, d.code_zv_h_a AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, d.code_gv_t_a AS code_gv_bas, d.code_zv_t_a AS code_zv_bas,
        hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
        CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
 FROM dbo.daryaft2 AS d
@@ -6793,8 +6797,8 @@ UNION ALL
 SELECT d.salmali, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.id, d.mablag_chek, d.sh_chek, d.date_chek, d.sh_jari, d.name_bank AS name_bank_shobe,
        0 AS code, 4 AS noe_nomayesh, CAST(0 AS bit) AS entakhab, d.vaziat AS vaziatgabi, d.vaziat_farsi, d.IdNagde,
        d.code_g_bank, d.code_k_bank, d.code_m_bank, d.code_t_bank, d.code_t2_bank, hk.code_h AS code_h_bank, hk.name_m AS name_h_bank,
-       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, 0 AS code_gv_bad, 0 AS code_zv_bad,
-       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, 0 AS code_gv_bas, 0 AS code_zv_bas,
+       b.code_g AS code_g_bad, b.code_k AS code_k_bad, b.code_m AS code_m_bad, b.code_t AS code_t_bad, b.code_t2 AS code_t2_bad, d.code_gv_h_a AS code_gv_bad, d.code_zv_h_a AS code_zv_bad,
+       c.code_g AS code_g_bas, c.code_k AS code_k_bas, c.code_m AS code_m_bas, c.code_t AS code_t_bas, c.code_t2 AS code_t2_bas, d.code_gv_t_a AS code_gv_bas, d.code_zv_t_a AS code_zv_bas,
        hb.code_h AS code_h_bad, hb.name_m AS name_h_bad, hc.code_h AS code_h_bas, hc.name_m AS name_h_bas,
        CAST(NULL AS nvarchar(50)) AS code_h_v_bad, CAST(NULL AS nvarchar(200)) AS name_h_v_bad, CAST(NULL AS nvarchar(50)) AS code_h_v_bas, CAST(NULL AS nvarchar(200)) AS name_h_v_bas
 FROM dbo.daryaft2 AS d

@@ -29,6 +29,22 @@ Partial Public Class Form_Kh_Daryaft2
     End Sub
 
     ''' <summary>
+    ''' F1 in the payer's (t7) or the income's (t11) related-party box, which Save asks for when the
+    ''' account has related parties: the parties of that account (Form_entakhab_hasab_vabaste11,
+    ''' noe 1 or 2), which fills the box and its name and saves the header; not once the receipt
+    ''' has its voucher (t4).
+    ''' </summary>
+    Private Sub t7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t7.KeyUp, t11.KeyUp
+        If e.KeyCode <> Keys.F1 Or Val(t4.Text) <> 0 Then Exit Sub
+        Dim payer As Boolean = sender Is t7
+        Form_entakhab_hasab_vabaste11.shart = " and (code_g='" & If(payer, code_g_daryaftkonande, code_g_daramad) & "' and code_k='" & If(payer, code_k_daryaftkonande, code_k_daramad) & "' and  code_m='" & If(payer, code_m_daryaftkonande, code_m_daramad) & "' and  code_t='" & If(payer, code_t_daryaftkonande, code_t_daramad) & "' and code_t2='" & If(payer, code_t2_daryaftkonande, code_t2_daramad) & "' ) "
+        Form_entakhab_hasab_vabaste11.noe = If(payer, 1, 2)
+        Form_entakhab_hasab_vabaste11.ShowDialog()
+        Form_entakhab_hasab_vabaste11.noe = 0
+        Form_entakhab_hasab_vabaste11.shart = ""
+    End Sub
+
+    ''' <summary>
     ''' The cash (t13) and cheque (t16) amounts are grouped by thousands and the total t17 (which
     ''' the user cannot type) follows them with the cash rows tf, as on its twin Form_Kh_Pardakht1.
     ''' </summary>

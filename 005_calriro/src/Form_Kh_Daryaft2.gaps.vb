@@ -179,7 +179,7 @@ Partial Public Class Form_Kh_Daryaft2
             t11.Enabled = False
         Else
             Dim open As Boolean = Val(t4.Text) = 0
-            t5.Enabled = open : t9.Enabled = open : t13.Enabled = open : t14.Enabled = open : t24.Enabled = open
+            t5.Enabled = open : t9.Enabled = open : t13.Enabled = open : t14.Enabled = open : t24.Enabled = open : t7.Enabled = open : t11.Enabled = open
         End If
         sabt1()
     End Sub

@@ -36,6 +36,7 @@ Partial Public Class Form_Kh_Odat
         Dim total As Double = 0
         For i As Integer = 0 To dt.Rows.Count - 1
             dt.Rows(i)("r") = i + 1
+            If Trim(dt.Rows(i)("vaziatgabi").ToString) = "bargashti" Then BouncedPair(dt.Rows(i))
             If CBool(dt.Rows(i)("En")) Then total += Val(dt.Rows(i)("mablag_chek").ToString)
         Next
         DataGridView1.DataSource = Nothing
@@ -48,8 +49,29 @@ Partial Public Class Form_Kh_Odat
     End Sub
 
     ''' <summary>
+    ''' A bounced cheque is held on the bounced cheques' pair (the year's defaults), which its return or
+    ''' legal action reverses: its row's accounts (the contra side in code_*_t_a, the cheque side in
+    ''' code_*_h_a) become that pair; its related parties stay.
+    ''' </summary>
+    Private Sub BouncedPair(ByVal row As DataRow)
+        Dim cmd As New SqlCommand("select code_g, code_k, code_m, code_t, code_t2 from pish_farz where name_h=@name_h and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
+        AddOdatKeys(cmd)
+        cmd.Parameters.AddWithValue("@name_h", "")
+        For Each side As String() In {New String() {"t_a", "طرف اسناد دریافتنی برگشتی"}, New String() {"h_a", "اسناد دریافتنی برگشتی"}}
+            cmd.Parameters("@name_h").Value = side(1)
+            Dim pair As New DataTable
+            Call New SqlDataAdapter(cmd).Fill(pair)
+            If pair.Rows.Count = 0 Then Continue For
+            For Each level As String In {"g", "k", "m", "t", "t2"}
+                row("code_" & level & "_" & side(0)) = pair.Rows(0)("code_" & level)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Records the tick of the current row (column 7): a ticked cheque joins document t1 in
-    ''' odat_chek_dayafti2 with its accounts and earlier status and becomes 'odati'; an unticked
+    ''' odat_chek_dayafti2 with its accounts and earlier status and becomes 'odati' ('hogogi' under
+    ''' legal action, r1 unticked); an unticked
     ''' one leaves it and gets its earlier status back. The document header is made first.
     ''' </summary>
     Private Sub endedie()
@@ -80,7 +102,8 @@ Partial Public Class Form_Kh_Odat
                     cmd.Parameters.AddWithValue("@s" & i, acc(7 + i))
                 Next
                 cmd.ExecuteNonQuery()
-                cmd.CommandText = "update daryaft2 set vaziat='odati', vaziat_farsi=N'عودت شده' where id=@id"
+                ' Without "عودت سند" (r1), as the voucher and odat read it, the cheque is under legal action: 'hogogi'.
+                cmd.CommandText = If(Not r1.Checked, "update daryaft2 set vaziat='hogogi', vaziat_farsi=N'حقوقی شده' where id=@id", "update daryaft2 set vaziat='odati', vaziat_farsi=N'عودت شده' where id=@id")
                 cmd.ExecuteNonQuery()
             Else
                 cmd.CommandText = "update daryaft2 set vaziat=(select top(1) vaziatgabi from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali), vaziat_farsi=(select top(1) vaziat_farsi from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali) where id=@id and exists (select 1 from odat_chek_dayafti2 where id_chek=@id and code=@code and salmali=@salmali)"

@@ -336,11 +336,11 @@ Partial Public Class Form_Kh_Pardakht1
             End If
 
             Form_entakhab_hasab_vabaste11.shart = ""
-            ' When the income account has linked sub-accounts, t11 stays disabled.
+            ' t11 is enabled when the recipient account has linked sub-accounts, which Save asks for.
             Form_entakhab_hasab_vabaste11.shart = " and (code_g='" & Me.code_g_daramad & "' and code_k='" & Me.code_k_daramad & "' and  code_m='" & Me.code_m_daramad & "' and  code_t='" & Me.code_t_daramad & "' and code_t2='" & Me.code_t2_daramad & "' ) "
             Form_entakhab_hasab_vabaste11.db_goroh_show()
             If Form_entakhab_hasab_vabaste11.dtab.Rows.Count > 0 Then
-                Me.t11.Enabled = False
+                Me.t11.Enabled = True
             End If
         End If
         ' Runs on every change to the total, so both queries above repeat as the user types an

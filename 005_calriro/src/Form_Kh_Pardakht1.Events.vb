@@ -198,6 +198,23 @@ Partial Public Class Form_Kh_Pardakht1
     End Sub
 
     ''' <summary>
+    ''' F1 in the payer's (t7) or the recipient's (t11) related-party box, which Save asks for when
+    ''' the account has related parties: the parties of that account, the condition set_sabt builds
+    ''' (Form_entakhab_hasab_vabaste11, noe 1 or 3), which fills the box and its name and saves the
+    ''' header, as the boxes of Form_Kh_Daryaft2 do.
+    ''' </summary>
+    Private Sub t7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t7.KeyUp, t11.KeyUp
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Then Exit Sub
+        Dim payer As Boolean = sender Is t7
+        Form_entakhab_hasab_vabaste11.shart = " and (code_g='" & If(payer, code_g_daryaftkonande, code_g_daramad) & "' and code_k='" & If(payer, code_k_daryaftkonande, code_k_daramad) & "' and  code_m='" & If(payer, code_m_daryaftkonande, code_m_daramad) & "' and  code_t='" & If(payer, code_t_daryaftkonande, code_t_daramad) & "' and code_t2='" & If(payer, code_t2_daryaftkonande, code_t2_daramad) & "' ) "
+        Form_entakhab_hasab_vabaste11.noe = If(payer, 1, 3)
+        Form_entakhab_hasab_vabaste11.ShowDialog()
+        Form_entakhab_hasab_vabaste11.noe = 0
+        Form_entakhab_hasab_vabaste11.shart = ""
+    End Sub
+
+    ''' <summary>
     ''' "Cash" is part of the header (nagde): ticking it saves the header at once (sabt1), as the
     ''' other header fields do.
     ''' </summary>

@@ -13,20 +13,57 @@ Partial Public Class Form_entakhab_hasab_vabaste11
     End Sub
 
     ''' <summary>
-    ''' Hands the chosen party (double click or Enter) to the cheque grid that asked for it, the
-    ''' receipt's (Form_Kh_Daryaft2, F1 in column 9) or the income slip's (Form_Kh_Daramad1, a typed
-    ''' code with several parties): the row's cells 9, 23 and 24 (11, 30 and 31 for the counter
-    ''' account) take its code, group and party, as their single-match branch (test_h_v_1) sets them.
+    ''' Hands the chosen party (double click or Enter) to the box or cheque grid that asked for it.
+    ''' The payer or income box of the receipt (Form_Kh_Daryaft2, F1 in t7 or t11: noe 1 or 2) or of
+    ''' the payment (Form_Kh_Pardakht1, noe 1 or 3) takes its code and name (code_h_zv, name_zv) and
+    ''' group and party (code_gv, code_zv), and the header is saved. A cheque grid takes the cells its
+    ''' single-match branch (test_h_v_1, test_h_v_2) fills: the receipt's (F1 in column 9) or the
+    ''' income slip's (Form_Kh_Daramad1) cells 9, 23 and 24 (11, 30 and 31 for the counter account),
+    ''' the opening cheques' (Form_Kh_Aval_Bank_Bargashti_Sandog1) cells 10, 24 and 25 (12, 31, 32).
     ''' </summary>
     Private Sub entakhab()
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim r As DataRowView = CType(DataGridView1.CurrentRow.DataRow, DataRowView)
-        Dim grid As DataGridView = If(Form_Kh_Daryaft2.Visible, Form_Kh_Daryaft2.DataGridView1, If(Form_Kh_Daramad1.Visible, Form_Kh_Daramad1.DataGridView1, Nothing))
+        Dim code As String = Trim(r("code_groh") & "") & Trim(r("code_zirgroh") & "")
+        Dim g As Integer = Val(r("code_groh") & ""), z As Integer = Val(r("code_zirgroh") & "")
+        If Form_Kh_Daryaft2.Visible And (noe = 1 Or noe = 2) Then
+            If noe = 1 Then
+                Form_Kh_Daryaft2.t7.Text = code : Form_Kh_Daryaft2.t8.Text = Trim(r("name_m") & "")
+                Form_Kh_Daryaft2.code_gv_daryaftkonande = g : Form_Kh_Daryaft2.code_zv_daryaftkonande = z
+            Else
+                Form_Kh_Daryaft2.t11.Text = code : Form_Kh_Daryaft2.t12.Text = Trim(r("name_m") & "")
+                Form_Kh_Daryaft2.code_gv_daramad = g : Form_Kh_Daryaft2.code_zv_daramad = z
+            End If
+            Form_Kh_Daryaft2.sabt1()
+            Close()
+            Exit Sub
+        End If
+        If Form_Kh_Pardakht1.Visible And (noe = 1 Or noe = 3) Then
+            If noe = 1 Then
+                Form_Kh_Pardakht1.t7.Text = code : Form_Kh_Pardakht1.t8.Text = Trim(r("name_m") & "")
+                Form_Kh_Pardakht1.code_gv_daryaftkonande = g : Form_Kh_Pardakht1.code_zv_daryaftkonande = z
+            Else
+                Form_Kh_Pardakht1.t11.Text = code : Form_Kh_Pardakht1.t12.Text = Trim(r("name_m") & "")
+                Form_Kh_Pardakht1.code_gv_daramad = g : Form_Kh_Pardakht1.code_zv_daramad = z
+            End If
+            Form_Kh_Pardakht1.sabt1()
+            Close()
+            Exit Sub
+        End If
+        Dim grid As DataGridView = If(Form_Kh_Daryaft2.Visible, Form_Kh_Daryaft2.DataGridView1, If(Form_Kh_Daramad1.Visible, Form_Kh_Daramad1.DataGridView1, If(Form_Kh_Aval_Bank_Bargashti_Sandog1.Visible, Form_Kh_Aval_Bank_Bargashti_Sandog1.DataGridView1, Nothing)))
         If grid IsNot Nothing AndAlso grid.CurrentCell IsNot Nothing Then
-            Dim c As Integer = If(grid.CurrentCell.ColumnIndex = 11, 11, 9)
-            grid.CurrentRow.Cells(c).Value = Trim(r("code_groh") & "") & Trim(r("code_zirgroh") & "")
-            grid.CurrentRow.Cells(If(c = 11, 30, 23)).Value = Val(r("code_groh") & "")
-            grid.CurrentRow.Cells(If(c = 11, 31, 24)).Value = Val(r("code_zirgroh") & "")
+            Dim c As Integer = grid.CurrentCell.ColumnIndex
+            If grid Is Form_Kh_Aval_Bank_Bargashti_Sandog1.DataGridView1 Then
+                c = If(c = 12, 12, 10)
+                grid.CurrentRow.Cells(c).Value = Trim(r("code_v") & "")
+                grid.CurrentRow.Cells(If(c = 12, 31, 24)).Value = g
+                grid.CurrentRow.Cells(If(c = 12, 32, 25)).Value = z
+            Else
+                c = If(c = 11, 11, 9)
+                grid.CurrentRow.Cells(c).Value = code
+                grid.CurrentRow.Cells(If(c = 11, 30, 23)).Value = g
+                grid.CurrentRow.Cells(If(c = 11, 31, 24)).Value = z
+            End If
             If Form_Kh_Daryaft2.Visible Then Form_Kh_Daryaft2.sabt2()
             Close()
         End If

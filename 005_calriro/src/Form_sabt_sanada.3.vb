@@ -139,8 +139,8 @@ Partial Public Class Form_sabt_sanada
             For i = 0 To Form_Kh_AsnadSarrsidShodeh1.DataGridView1.RowCount - 1
 
                 ' Only rows whose first cell is ticked produce lines. Unticked rows are skipped
-                ' entirely.
-                If Form_Kh_AsnadSarrsidShodeh1.DataGridView1.GetRow(i).Cells(0).Value = True Then
+                ' entirely, and so is a cheque whose receipt's voucher already booked this pair.
+                If Form_Kh_AsnadSarrsidShodeh1.DataGridView1.GetRow(i).Cells(0).Value = True AndAlso Not ReceiptPosted(Val(Form_Kh_AsnadSarrsidShodeh1.DataGridView1.GetRow(i).Cells(34).Value.ToString)) Then
 
                     Tavzihat1 = "دریافت " & Trim(Form_Kh_AsnadSarrsidShodeh1.TextBoxX1.Text) & " - " & Trim(Form_Kh_AsnadSarrsidShodeh1.DataGridView1.GetRow(i).Cells(5).Value.ToString)
 
@@ -258,5 +258,13 @@ Partial Public Class Form_sabt_sanada
 
         amel = True
         Return amel
+    End Function
+
+    ''' <summary>True when the receipt of the received cheque with this id (daryaft2) has its voucher.</summary>
+    Private Function ReceiptPosted(ByVal id As Double) As Boolean
+        Dim cmd As New SqlClient.SqlCommand("select top(1) h.sanad from daryaft2 d join daryaft1 h on h.code_d=d.code_d and h.salmali=d.salmali and h.code_a=d.code_a and h.code_sh=d.code_sh and h.code_b=d.code_b and h.code_da=d.code_da and h.code_dy=d.code_dy where d.id=@id", ClsFunction.setcon)
+        cmd.Parameters.AddWithValue("@id", id)
+        Dim v As Object = cmd.ExecuteScalar()
+        Return v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso Val(v.ToString) <> 0
     End Function
 End Class

@@ -38,8 +38,9 @@ Public Class TreasuryTests
     End Sub
 
     ' A cash payment (پرداخت): cash ticked and its amount typed make the header; the payer (a bank
-    ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9; Save books
-    ' it in a new voucher, debit recipient and credit payer.
+    ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9. Save asks for
+    ' the recipient's related party, which F1 in t11 picks; Save then books it in a new voucher, debit
+    ' recipient (with its party) and credit payer.
     <Fact>
     Public Sub CashPaymentIsSavedWithItsRecipientInItsVoucher()
         set_narmafzar.system_daryaft = True
@@ -51,6 +52,8 @@ Public Class TreasuryTests
                 If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
                 Account(y, "بانک ملی", 1, 11, 2, 1)
                 Account(y, "لوازم اداری", 8, 3, 9)
+                ' The recipient's related party, as the chart keeps it.
+                Exec("delete from zirgroh_vabaste where salmali=@y and code_groh=4 and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh=4 and code_dy='0'; insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,4,2,N'رضایی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,4,2,8,3,9,0,0,1,'803009','42','0','0','0','0','0')", args:={"@y", y})
                 Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
                     Sub(f)
                         Try
@@ -61,6 +64,9 @@ Public Class TreasuryTests
                             Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Press(f, "SaveToolStripButton")
+                            Raise(Ctl(Of Control)(f, "t11"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            Assert.Equal("رضایی", Ctl(Of Control)(f, "t12").Text)
+                            Press(f, "SaveToolStripButton")
                         Finally
                             ' An unsaved payment refuses to close: it is deleted (F5) as a person leaves it.
                             If Trim(Ctl(Of Control)(f, "t4").Text) = "" Then Press(f, "ToolStripButton1")
@@ -68,12 +74,14 @@ Public Class TreasuryTests
                     End Sub,
                     Sub(p) Picking(p, "111002001"),
                     Sub(p) Picking(p, "803009"),
+                    Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "2"),
                     Sub(v) Press(v, "NewToolStripButton"))
+                Assert.Contains("لطفا وابسته ریافت کننده را انتخاب نمایید", seen)
                 Dim head = Query("select mablag_nagd,code_g_daryaftkonande,code_k_daryaftkonande,code_m_daryaftkonande,code_t_daryaftkonande,code_g_daramad,code_k_daramad,code_m_daramad,sharh,sanad from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(head.Rows.Count = 1, String.Join(" / ", seen))
                 Assert.Equal({"300000", "1", "11", "2", "1", "8", "3", "9", "خرید لوازم"}, head.Rows(0).ItemArray.Take(9).Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0"), v.ToString().Trim())).ToArray())
-                Dim lines = Query("select mab_bad, mab_bas, code_g, code_k, code_m, code_t from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
-                Assert.Equal({"8-3-9-0:300000:0", "1-11-2-1:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Skip(2).Select(Function(c) Val(c.ToString()))) & ":" & CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")).ToArray())
+                Dim lines = Query("select mab_bad, mab_bas, code_g, code_k, code_m, code_t, code_goroh, code_zirgoroh from sanad2 where salmali=@y and code_s=@s and code_dy='0' order by r", args:={"@y", y, "@s", Val(head.Rows(0)("sanad").ToString())})
+                Assert.Equal({"8-3-9-0-4-2:300000:0", "1-11-2-1-0-0:0:300000"}, lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("-", r.ItemArray.Skip(2).Select(Function(c) Val(c.ToString()))) & ":" & CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")).ToArray())
             End Using
         Finally
             set_narmafzar.system_daryaft = False
@@ -83,7 +91,7 @@ Public Class TreasuryTests
     ' A cheque received with a receipt (ReceivedCheque) is deposited through "نقد و واگذاری": deposit
     ' chosen, the bank picked with F1, the cheques loaded and this one ticked; Save books the deposit:
     ' debit the cheques at the banks and credit their contra account (the defaults), and the
-    ' receipt's cheques-at-the-cashbox pair reversed. The cheque is then at that bank.
+    ' receipt's cheques-at-the-cashbox pair reversed, with the cheque's related party on its side. The cheque is then at that bank.
     <Fact>
     Public Sub ReceivedChequeIsDepositedAtTheBank()
         set_narmafzar.system_daryaft = True
@@ -110,15 +118,15 @@ Public Class TreasuryTests
                 Assert.Equal("nazdebank:1:11:2:1", String.Join(":", cheque.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim())))
                 Dim deposit = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(deposit.Rows.Count = 1 AndAlso Val(deposit.Rows(0)("code_s").ToString()) > 0, String.Join(" / ", seen))
-                Assert.Equal({"9-15-2:400000:0", "9-16-2:0:400000", "9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(deposit.Rows(0)("code_s")), "نقد چک"))
+                Assert.Equal({"9-15-2:400000:0/3-1", "9-16-2:0:400000", "9-16-1:400000:0", "9-15-1:0:400000/3-1"}, VoucherLines(y, CInt(deposit.Rows(0)("code_s")), "نقد چک"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
 
-    ' Cashing (نقد) takes the cheques due by today: the one ticked leaves the cashbox, its cashbox pair
-    ' reversed in the voucher, and is cashed.
+    ' Cashing (نقد) takes the cheques due by today: the one ticked leaves the cashbox and is cashed; the
+    ' voucher debits the bank, credits its income and reverses its cashbox pair with its related party.
     <Fact>
     Public Sub DueChequeIsCashed()
         set_narmafzar.system_daryaft = True
@@ -142,15 +150,15 @@ Public Class TreasuryTests
                 Assert.Equal("nageshode", Query("select vaziat from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y}).Rows(0)(0).ToString())
                 Dim code_s = Query("select code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(code_s.Rows.Count = 1, String.Join(" / ", seen))
-                Assert.Equal({"9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(code_s.Rows(0)(0)), "نقد چک"))
+                Assert.Equal({"1-11-2:400000:0", modPublic.CodeGDaramad & "-1-2:0:400000", "9-16-1:400000:0", "9-15-1:0:400000/3-1"}, VoucherLines(y, CInt(code_s.Rows(0)(0)), "نقد چک"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
 
-    ' Returning (عودت) a cheque at the cashbox to its payer: ticked in the returnable cheques, it is
-    ' returned and Save reverses its cashbox pair.
+    ' Returning (عودت) a cheque at the cashbox to its payer: with "عودت سند" (r1) ticked, the cheque
+    ' ticked in the returnable cheques is returned and Save reverses its cashbox pair.
     <Fact>
     Public Sub ChequeAtTheCashboxIsReturned()
         set_narmafzar.system_daryaft = True
@@ -162,6 +170,7 @@ Public Class TreasuryTests
                 seen.AddRange(ClickThrough(w.Item("عودتاسناددریافتیToolStripMenuItem"),
                     Sub(f)
                         TypeIn(f, "t4", "عودت به پرداخت کننده")
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
                         Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                         g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(3).Value & "") = "123456").Cells(7)
                         g.BeginEdit(False)
@@ -174,7 +183,7 @@ Public Class TreasuryTests
                 Assert.Equal("odati", Query("select vaziat from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y}).Rows(0)(0).ToString())
                 Dim code_s = Query("select code_s from odat_chek_dayafti1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(code_s.Rows.Count = 1, String.Join(" / ", seen))
-                Assert.Equal({"9-16-1:400000:0", "9-15-1:0:400000"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "عودت چک"))
+                Assert.Equal({"9-16-1:400000:0", "9-15-1:0:400000/3-1"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "عودت چک"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
@@ -182,8 +191,10 @@ Public Class TreasuryTests
     End Sub
 
     ' "اسناد سررسید نشده" lists a received cheque at the cashbox that falls due after the document's
-    ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque; Save books it:
-    ' debit the cheques at the cashbox, credit their contra account.
+    ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque. Its receipt's voucher
+    ' booked it (debit the cheques at the cashbox with its related party, credit their contra account)
+    ' with the cash (debit the bank, credit the income with the party picked in t11), so Save books it
+    ' no second time.
     <Fact>
     Public Sub ChequeNotYetDueIsBookedAtTheCashbox()
         set_narmafzar.system_daryaft = True
@@ -208,7 +219,11 @@ Public Class TreasuryTests
                     Sub(v) Press(v, "NewToolStripButton")))
                 Dim doc = Query("select h.sanad, d.IdKh from daryaft1kh h join daryaft2 d on d.IdKh=h.code_d and d.salmali=h.salmali where h.Noe=0 and h.salmali=@y and h.code_dy='0' and d.sh_chek='123456'", args:={"@y", y})
                 Assert.True(doc.Rows.Count = 1 AndAlso Val(doc.Rows(0)("sanad").ToString()) > 0, String.Join(" / ", seen))
-                Assert.Equal({"9-15-1:400000:0", "9-16-1:0:400000"}, VoucherLines(y, CInt(Val(doc.Rows(0)("sanad").ToString())), "دریافت"))
+                Dim receipt As Integer = CInt(Val(Query("select sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0)(0).ToString()))
+                Dim gd As Integer = modPublic.CodeGDaramad
+                Assert.Equal({"1-11-2:250000:0", gd & "-1-3:0:250000/5-1", "9-15-1:400000:0/3-1", "9-16-1:0:400000"}, VoucherLines(y, receipt, "دریافت"))
+                Dim booked = Query("select sum(mab_bad) from sanad2 where salmali=@y and code_dy='0' and code_g=9 and code_k=15 and code_m=1 and (code_s=@a or code_s=@b)", args:={"@y", y, "@a", receipt, "@b", CInt(Val(doc.Rows(0)("sanad").ToString()))})
+                Assert.Equal("400000", CDec(booked.Rows(0)(0)).ToString("0"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
@@ -228,7 +243,7 @@ Public Class TreasuryTests
                 Account(y, "بانک ملی", 1, 11, 2, 1)
                 Account(y, "بانک ملت", 1, 11, 2, 2)
                 Account(y, "اجاره", gd, 1, 2)
-                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", gd & "01002")
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01")
                 seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
                     Sub(f)
                         Ctl(Of RadioButton)(f, "r1").Checked = True
@@ -311,56 +326,94 @@ Public Class TreasuryTests
         End Try
     End Sub
 
-    ' A complete cheque deposited at bank 111002001 is collected (وصول, r1), bounced (برگشت, r2) or
-    ' returned to the cashbox (r3) in the collection window: loaded, ticked with Space and saved.
+    ' A cheque deposited at bank 111002001 is collected (وصول, r1), bounced (برگشت, r2) or returned to
+    ' the cashbox (r3) in the collection window (DepositedAndTaken).
     ' Collected, its voucher debits the bank, credits its income and reverses its pair of cheques at
     ' the banks; bounced or returned, it books the pair of bounced cheques or of cheques at the cashbox
-    ' (the defaults) and reverses the pair at the banks.
+    ' (the defaults) and reverses the pair at the banks, each with the cheque's related party on its side.
     <Theory>
-    <InlineData("r1", "vosokshode", "1-11-2:400000:0|{0}-1-2:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
-    <InlineData("r2", "bargashti", "9-15-3:400000:0|9-16-3:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
-    <InlineData("r3", "nazdesandogbargashti", "9-15-1:400000:0|9-16-1:0:400000|9-16-2:400000:0|9-15-2:0:400000")>
+    <InlineData("r1", "vosokshode", "1-11-2:400000:0|{0}-1-2:0:400000|9-16-2:400000:0|9-15-2:0:400000/3-1")>
+    <InlineData("r2", "bargashti", "9-15-3:400000:0/3-1|9-16-3:0:400000|9-16-2:400000:0|9-15-2:0:400000/3-1")>
+    <InlineData("r3", "nazdesandogbargashti", "9-15-1:400000:0/3-1|9-16-1:0:400000|9-16-2:400000:0|9-15-2:0:400000/3-1")>
     Public Sub DepositedChequeIsCollectedBouncedOrReturned(operation As String, state As String, lines As String)
         set_narmafzar.system_daryaft = True
         Try
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
-                Dim gd As Integer = modPublic.CodeGDaramad
-                Exec("delete from vosol_bargashti1 where salmali=@y and code_dy='0'; delete from vosol_bargashti2 where salmali=@y and code_dy='0'", args:={"@y", y})
-                Account(y, "بانک ملی", 1, 11, 2, 1)
-                Account(y, "اجاره", gd, 1, 2)
-                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", gd & "01002", True)
-                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
-                    Sub(f)
-                        Ctl(Of RadioButton)(f, "r2").Checked = True
-                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
-                        Press(f, "ButtonX1")
-                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
-                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
-                        Press(f, "SaveToolStripButton")
-                    End Sub,
-                    Sub(p) Picking(p, "111002001"),
-                    Sub(v) Press(v, "NewToolStripButton")))
-                seen.AddRange(ClickThrough(w.Item("وصولوبرگشتیاسناددریافتیToolStripMenuItem"),
-                    Sub(f)
-                        Ctl(Of RadioButton)(f, operation).Checked = True
-                        Press(f, "ButtonX1")
-                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(6)
-                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
-                        Press(f, "SaveToolStripButton")
-                    End Sub,
-                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim seen = DepositedAndTaken(w, y, operation)
                 Assert.True(Query("select * from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456' and vaziat=@v", args:={"@y", y, "@v", state}).Rows.Count = 1, String.Join(" / ", seen))
                 Dim code_s = Query("select code_s from vosol_bargashti1 where salmali=@y and code_dy='0'", args:={"@y", y})
                 Assert.True(code_s.Rows.Count = 1 AndAlso Val(code_s.Rows(0)(0) & "") > 0, String.Join(" / ", seen))
-                Assert.Equal(String.Format(lines, gd).Split("|"c), VoucherLines(y, CInt(code_s.Rows(0)(0)), "وصول چک"))
+                Assert.Equal(String.Format(lines, modPublic.CodeGDaramad).Split("|"c), VoucherLines(y, CInt(code_s.Rows(0)(0)), "وصول چک"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
+
+    ' Legal action (اقدام حقوقی) on a bounced cheque: in the returned-cheques window with "حقوقی کردن
+    ' سند" (r2) ticked, the bounced cheque ticked is under legal action ('hogogi') and Save books it to
+    ' the legal pair (the year's defaults 'اسناد حقوقی' and 'طرف اسناد حقوقی') and reverses its bounced pair.
+    <Fact>
+    Public Sub BouncedChequeIsTakenToLegalAction()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from odat_chek_dayafti1 where salmali=@y and code_dy='0'; delete from odat_chek_dayafti2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Dim seen = DepositedAndTaken(w, y, "r2")
+                seen.AddRange(ClickThrough(w.Item("عودتاسناددریافتیToolStripMenuItem"),
+                    Sub(f)
+                        TypeIn(f, "t4", "اقدام حقوقی")
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(3).Value & "") = "123456").Cells(7)
+                        g.BeginEdit(False)
+                        CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                        g.NotifyCurrentCellDirty(True)
+                        g.EndEdit()
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Assert.Equal("hogogi", Query("select vaziat from daryaft2 where salmali=@y and code_dy='0' and sh_chek='123456'", args:={"@y", y}).Rows(0)(0).ToString())
+                Dim code_s = Query("select code_s from odat_chek_dayafti1 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1 AndAlso Val(code_s.Rows(0)(0) & "") > 0, String.Join(" / ", seen))
+                Assert.Equal({"9-15-4:400000:0/3-1", "9-16-4:0:400000", "9-16-3:400000:0", "9-15-3:0:400000/3-1"}, VoucherLines(y, CInt(Val(code_s.Rows(0)(0).ToString())), "عودت چک"))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' A received cheque (ReceivedCheque) due this year, deposited at bank 111002001 through "نقد و واگذاری",
+    ' then collected, bounced or returned (operation) in the collection window: loaded, ticked with Space, saved.
+    Private Function DepositedAndTaken(w As Opened, y As Integer, operation As String) As List(Of String)
+        Exec("delete from vosol_bargashti1 where salmali=@y and code_dy='0'; delete from vosol_bargashti2 where salmali=@y and code_dy='0'", args:={"@y", y})
+        Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01")
+        seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+            Sub(f)
+                Ctl(Of RadioButton)(f, "r2").Checked = True
+                Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                Press(f, "ButtonX1")
+                Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                Press(f, "SaveToolStripButton")
+            End Sub,
+            Sub(p) Picking(p, "111002001"),
+            Sub(v) Press(v, "NewToolStripButton")))
+        seen.AddRange(ClickThrough(w.Item("وصولوبرگشتیاسناددریافتیToolStripMenuItem"),
+            Sub(f)
+                Ctl(Of RadioButton)(f, operation).Checked = True
+                Press(f, "ButtonX1")
+                Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(6)
+                Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                Press(f, "SaveToolStripButton")
+            End Sub,
+            Sub(v) Press(v, "NewToolStripButton")))
+        Return seen
+    End Function
 
     ' The collection filter: the bank picked with F1 in t9 (the next step) is both ends of its range; Show.
     Private Sub FilteringByBank(filter As Form)
@@ -369,48 +422,61 @@ Public Class TreasuryTests
         Press(filter, "ToolStripButton1")
     End Sub
 
-    ' A cheque of 400,000, number 123456, due on the 15th of next year's first month (or due), typed into a new
-    ' receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the receipt, with
-    ' its income account picked (F1) when one is given;
-    ' the year's defaults hold the cheque accounts (off the balance sheet), as the defaults window sets them.
-    ' A complete cheque also gets its account number (column 5), its bank branch (F1 in column 6) and
-    ' the related party of its account (F1 in column 9), which collection and bounce require.
-    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional income As String = Nothing, Optional complete As Boolean = False) As List(Of String)
+    ' A cheque of 400,000, number 123456, due on the 15th of next year's first month (or due), typed complete
+    ' into a new receipt's cheque grid (its row made with "ایجاد سطر"), after the cash amount that makes the
+    ' receipt: its account number (column 5), bank branch (F1 in column 6), income account (F1 in column 7)
+    ' and the related party of its account (F1 in column 9). The receipt lands in bank 111002001 (F1 in t5)
+    ' from the income 'عوارض' (F1 in t9), whose related party Save asks for and F1 in t11 picks; Save posts
+    ' it in a new voucher. The year's defaults hold the cheque accounts (off the balance sheet), as the
+    ' defaults window sets them.
+    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing) As List(Of String)
+        Dim gd As Integer = modPublic.CodeGDaramad
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
-        For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"}), ({"اسناد دریافتنی برگشتی", "5"}), ({"طرف اسناد دریافتنی برگشتی", "6"})}
+        For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"}), ({"اسناد دریافتنی برگشتی", "5"}), ({"طرف اسناد دریافتنی برگشتی", "6"}), ({"اسناد حقوقی", "7"}), ({"طرف اسناد حقوقی", "8"})}
             Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = (CInt(d(1)) + 1) \ 2
             Account(y, d(0), 9, k, m)
             Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
         Next
-        ' The bank and branch (the banks window's tables) and the related party of the cheques account, as the chart keeps it.
-        If complete Then Exec("delete from zirgroh_vabaste where salmali=@y and code_groh=3 and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh=3 and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0')", args:={"@y", y})
-        Dim steps As New List(Of Action(Of Form)) From {
+        Account(y, "بانک ملی", 1, 11, 2, 1)
+        Account(y, "اجاره", gd, 1, 2)
+        Account(y, "عوارض", gd, 1, 3)
+        ' The bank and branch (the banks window's tables), the related party of the cheques account and
+        ' that of the income 'عوارض', as the chart keeps them.
+        Exec("delete from zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,N'کریمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,@g,1,3,0,0,1,@h,'51','0','0','0','0','0')", args:={"@y", y, "@g", gd, "@h", gd & "01003"})
+        Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1")
+        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"),
             Sub(f)
+                TypeIn(f, "t2", set_data.date_roze)
                 TypeIn(f, "t15", "اجاره")
                 Ctl(Of CheckBox)(f, "ch1").Checked = True
                 TypeIn(f, "t13", "250000")
                 Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                For Each box In {"t5", "t9", "t11"}
+                    Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                Next
                 Press(f, "ToolStripMenuItem5")
                 Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, If(due, (ThisShamsiYear + 1) & "/01/15")})}
+                For Each cell In {({2, "400000"}), ({3, "123456"}), ({4, If(due, (ThisShamsiYear + 1) & "/01/15")}), ({5, "7788"})}
                     g.CurrentCell = g.Rows(0).Cells(CInt(cell(0)))
                     Typing(g, CStr(cell(1)))
                 Next
-                If complete Then g.CurrentCell = g.Rows(0).Cells(5) : Typing(g, "7788") : g.CurrentCell = g.Rows(0).Cells(6) : Key(g, Keys.F1)
-                ' The income account (F1 in column 7) makes the cheque's income share.
-                If income IsNot Nothing Then g.CurrentCell = g.Rows(0).Cells(7) : Key(g, Keys.F1)
-                If complete Then g.CurrentCell = g.Rows(0).Cells(9) : Key(g, Keys.F1)
-            End Sub}
-        If complete Then steps.Add(Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91"))
-        If income IsNot Nothing Then steps.Add(Sub(p) Picking(p, income))
-        If complete Then steps.Add(Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1"))
-        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"), steps.ToArray())
+                For Each c In {6, 7, 9}
+                    g.CurrentCell = g.Rows(0).Cells(c)
+                    Key(g, Keys.F1)
+                Next
+                Press(f, "SaveToolStripButton")
+            End Sub,
+            Sub(p) Picking(p, "111002001"), Sub(p) Picking(p, gd & "01003"), party,
+            Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91"),
+            Sub(p) Picking(p, gd & "01002"), party,
+            Sub(v) Press(v, "NewToolStripButton"))
     End Function
 
-    ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit.
+    ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit
+    ' and the related party (group-party) where one is booked.
     Private Function VoucherLines(y As Integer, code_s As Integer, kind As String) As String()
-        Return Query("select code_g, code_k, code_m, mab_bad, mab_bas from sanad2 where salmali=@y and code_s=@s and noe_atf=@n and code_dy='0' order by r", args:={"@y", y, "@s", code_s, "@n", kind}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "-" & r(1).ToString().Trim() & "-" & r(2).ToString().Trim() & ":" & CDec(r(3)).ToString("0") & ":" & CDec(r(4)).ToString("0")).ToArray()
+        Return Query("select code_g, code_k, code_m, mab_bad, mab_bas, code_goroh, code_zirgoroh from sanad2 where salmali=@y and code_s=@s and noe_atf=@n and code_dy='0' order by r", args:={"@y", y, "@s", code_s, "@n", kind}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "-" & r(1).ToString().Trim() & "-" & r(2).ToString().Trim() & ":" & CDec(r(3)).ToString("0") & ":" & CDec(r(4)).ToString("0") & If(Val(r(5) & "") > 0, "/" & Val(r(5) & "") & "-" & Val(r(6) & ""), "")).ToArray()
     End Function
 
     ' The taxpayer terminal's sheet (ثبت درآمد پایانه مودیان): a new sheet with its place of receipt
