@@ -20,6 +20,9 @@ Partial Public Class Form_entakhab_hasab_vabaste11
     ''' single-match branch (test_h_v_1, test_h_v_2) fills: the receipt's (F1 in column 9) or the
     ''' income slip's (Form_Kh_Daramad1) cells 9, 23 and 24 (11, 30 and 31 for the counter account),
     ''' the opening cheques' (Form_Kh_Aval_Bank_Bargashti_Sandog1) cells 10, 24 and 25 (12, 31, 32).
+    ''' The deleted vouchers' grid (Form_sanad_ha1Del, noe 1) takes cells 2, 13, 14 and 19 to 21; the
+    ''' received-cheques filter's boxes (its noe 1, 2, 11, 12) and the cheque books' party box
+    ''' (TextBoxX6, TextBoxX5) take the same with their group and party fields.
     ''' </summary>
     Private Sub entakhab()
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
@@ -47,6 +50,35 @@ Partial Public Class Form_entakhab_hasab_vabaste11
                 Form_Kh_Pardakht1.code_gv_daramad = g : Form_Kh_Pardakht1.code_zv_daramad = z
             End If
             Form_Kh_Pardakht1.sabt1()
+            Close()
+            Exit Sub
+        End If
+        If Form_sanad_ha1Del.Visible And noe = 1 AndAlso Form_sanad_ha1Del.DataGridView1.CurrentRow IsNot Nothing Then
+            Dim row As DataGridViewRow = Form_sanad_ha1Del.DataGridView1.CurrentRow
+            row.Cells(2).Value = Trim(r("code_v") & "") : row.Cells(13).Value = g : row.Cells(14).Value = z
+            row.Cells(19).Value = Val(r("code_m1") & "") : row.Cells(20).Value = Val(r("code_m2") & "") : row.Cells(21).Value = Val(r("code_m3") & "")
+            Close()
+            Exit Sub
+        End If
+        If Form_Kh_Daftar_As_Daryaftani_Filter.Visible Then
+            Dim f As Form_Kh_Daftar_As_Daryaftani_Filter = Form_Kh_Daftar_As_Daryaftani_Filter
+            Select Case f.noe
+                Case 1 : f.t13.Text = code : f.t14.Text = Trim(r("name_m") & "") : f.gv1 = g : f.zv1 = z
+                Case 2 : f.t15.Text = code : f.t16.Text = Trim(r("name_m") & "") : f.gv2 = g : f.zv2 = z
+                Case 11 : f.t70.Text = code : f.t71.Text = Trim(r("name_m") & "") : f.gvd1 = g : f.zvd1 = z
+                Case 12 : f.t72.Text = code : f.t73.Text = Trim(r("name_m") & "") : f.gvd2 = g : f.zvd2 = z
+            End Select
+            Close()
+            Exit Sub
+        End If
+        If Form_moshakhasat_chek2.Visible Or Form_moshakhasat_chek1a.Visible Then
+            If Form_moshakhasat_chek2.Visible Then
+                Form_moshakhasat_chek2.TextBoxX6.Text = Trim(r("code_v") & "") : Form_moshakhasat_chek2.TextBoxX5.Text = Trim(r("name_m") & "")
+                Form_moshakhasat_chek2.code_groh = g : Form_moshakhasat_chek2.code_zirgroh = z
+            Else
+                Form_moshakhasat_chek1a.TextBoxX6.Text = Trim(r("code_v") & "") : Form_moshakhasat_chek1a.TextBoxX5.Text = Trim(r("name_m") & "")
+                Form_moshakhasat_chek1a.code_groh = g : Form_moshakhasat_chek1a.code_zirgroh = z
+            End If
             Close()
             Exit Sub
         End If
