@@ -4207,6 +4207,10 @@ CREATE TABLE [dbo].[samat] (
     [SabtDaramadRizIransystem] bit NOT NULL DEFAULT(0)
 )
 GO
+-- One settings row per organisation: the year window's insert of another (Form_salmali, in a Try)
+-- fails, and the readers (Form_sabt_sanada.24/.25) branch on none or one row.
+CREATE UNIQUE INDEX [IX_samat_organisation] ON [dbo].[samat] ([code_a], [code_sh], [code_b], [code_da], [code_dy])
+GO
 
 CREATE TABLE [dbo].[sanad1] (
     [salmali] int NULL,
