@@ -207,11 +207,11 @@ Partial Public Class Form_Kh_Pardakht1
         If e.KeyCode <> Keys.F1 Then Exit Sub
         If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Then Exit Sub
         Dim payer As Boolean = sender Is t7
-        Form_entakhab_hasab_vabaste11.shart = " and (code_g='" & If(payer, code_g_daryaftkonande, code_g_daramad) & "' and code_k='" & If(payer, code_k_daryaftkonande, code_k_daramad) & "' and  code_m='" & If(payer, code_m_daryaftkonande, code_m_daramad) & "' and  code_t='" & If(payer, code_t_daryaftkonande, code_t_daramad) & "' and code_t2='" & If(payer, code_t2_daryaftkonande, code_t2_daramad) & "' ) "
-        Form_entakhab_hasab_vabaste11.noe = If(payer, 1, 3)
-        Form_entakhab_hasab_vabaste11.ShowDialog()
-        Form_entakhab_hasab_vabaste11.noe = 0
-        Form_entakhab_hasab_vabaste11.shart = ""
+        If payer Then
+            Form_entakhab_hasab_vabaste11.PickFor(1, code_g_daryaftkonande, code_k_daryaftkonande, code_m_daryaftkonande, code_t_daryaftkonande, code_t2_daryaftkonande)
+        Else
+            Form_entakhab_hasab_vabaste11.PickFor(3, code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad)
+        End If
     End Sub
 
     ''' <summary>

@@ -8,6 +8,18 @@ Partial Public Class Form_entakhab_hasab_vabaste11
         DataGridView1.DataSource = dtab
     End Sub
 
+    ''' <summary>
+    ''' Shows the parties of one account (its codes as the callers' condition names them) for the box
+    ''' of kind noe, then clears the condition and kind again: the receipt's and payment's F1 in t7/t11.
+    ''' </summary>
+    Public Sub PickFor(ByVal kind As Integer, ByVal g As Object, ByVal k As Object, ByVal m As Object, ByVal t As Object, ByVal t2 As Object)
+        shart = " and (code_g='" & g & "' and code_k='" & k & "' and  code_m='" & m & "' and  code_t='" & t & "' and code_t2='" & t2 & "' ) "
+        noe = kind
+        ShowDialog()
+        noe = 0
+        shart = ""
+    End Sub
+
     Private Sub Form_entakhab_hasab_vabaste11_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         db_goroh_show()
     End Sub
