@@ -1289,9 +1289,11 @@ GO
 -- The villages of each report scope chosen in SelbeTo (session Id), once each, with the names of
 -- their province, county, district and rural district. The scope is the session's deepest chosen
 -- level (CalriRoRADSys.dbo.dehyarientekabMaxSath): a row there names a province, county, district,
--- rural district or village, its Sabt* flags telling which codes it fixes.
+-- rural district or village, its Sabt* flags telling which codes it fixes (they stand for dehyari's own).
 CREATE VIEW [dbo].[dehyariShow] AS
-SELECT d.*, e.Id, e.Sath, e.SabtOs, e.SabtSh, e.SabtBa, e.SabtDa, e.SabtDy,
+SELECT d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.name_dy, d.code_posty, d.tel, d.fax, d.adress, d.arm, d.codeing_p, d.Sabt, d.ShowArm,
+       d.Daraje, d.Groh, d.Jamiyat, d.Kanevar, d.Bostan, d.AtashNeshani, d.GameZobale, d.HamleZpbale, d.GolzarShohada, d.Aramestan, d.Gasalkhane,
+       d.email, d.NameLatin, d.ShenaseMaliyati, d.KilidKhososi, d.sh_egtasadi, d.KilidOmomi, d.E1, e.Id, e.Sath, e.SabtOs, e.SabtSh, e.SabtBa, e.SabtDa, e.SabtDy,
        (SELECT TOP (1) o.name_a FROM CalriRoRADSys.dbo.Ostan AS o WHERE o.code_a = d.code_a) AS name_a,
        (SELECT TOP (1) s.name_sh FROM CalriRoRADSys.dbo.shahrastan AS s WHERE s.code_a = d.code_a AND s.code_sh = d.code_sh) AS name_sh,
        (SELECT TOP (1) b.name_b FROM CalriRoRADSys.dbo.bakhsh AS b WHERE b.code_a = d.code_a AND b.code_sh = d.code_sh AND b.code_b = d.code_b) AS name_b,

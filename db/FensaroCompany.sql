@@ -7351,8 +7351,6 @@ SELECT b.*,
        v.Avarez AS [Avarez],
        v.Bedehi AS [Bedehi],
        v.DateDaryaft AS [DateDaryaft],
-       CAST(NULL AS nvarchar(200)) AS [LastName],
-       CAST(NULL AS nvarchar(200)) AS [name],
        v.Talab AS [Talab]
 FROM dbo.[View_Khanevar] AS b
      INNER JOIN dbo.Table_AR_Avaledore AS v ON v.name = b.id AND v.LastName = b.CodeKhanevar AND v.code_dy = b.code_dy
@@ -7374,10 +7372,8 @@ SELECT b.*,
        z.IdGabz AS [IdGabz],
        z.IdMohasebe AS [IdMohasebe],
        z.Id AS [IdRiz],
-       CAST(NULL AS nvarchar(200)) AS [LastName],
        z.MablaghAvarez AS [MablaghAvarez],
        z.Moavaghe AS [Moavaghe],
-       CAST(NULL AS nvarchar(200)) AS [name],
        z.Takhfif AS [Takhfif],
        z.TalabGabli AS [TalabGabli]
 FROM dbo.[View_Khanevar] AS b

@@ -264,6 +264,8 @@ public sealed partial class Engine : IDisposable
                 sql = "SELECT " + string.Join(", ", inner.Select((c, i) => $"__v.{Q(ColAlias(c, i))} AS {Q(names[i])}")) + $" FROM ({sql}) AS __v";
                 cols = inner.Select((c, i) => new Column(names[i], c.Type, c.Nullable)).ToList();
             }
+            var twice = cols.GroupBy(c => c.Name, StringComparer.OrdinalIgnoreCase).FirstOrDefault(g => g.Key != "" && g.Count() > 1);
+            if (twice != null) throw new SqlError(4506, 16, $"Column names in each view or function must be unique. Column name '{twice.Key}' in view or function '{obj.Name}' is specified more than once.");
             return sql;
         }
         finally { ctxDb = saved; depth--; }

@@ -936,7 +936,7 @@ public sealed partial class Engine
         {
             // check that the view compiles, as SQL Server does at CREATE time
             try { ExpandView(new ObjRef { Name = name, Definition = text, Db = DbOfSchema(schema) }, out _); }
-            catch (SqlError e) when (e.Number is not (207 or 208 or 4104 or 137 or 102 or 205)) { } // forms the stand-in cannot run yet still get stored
+            catch (SqlError e) when (e.Number is not (207 or 208 or 4104 or 137 or 102 or 205 or 4506)) { } // forms the stand-in cannot run yet still get stored
         }
         Server.Exec(Conn, $"INSERT OR REPLACE INTO {schema}.__modules(name, type, definition, created) VALUES(@n, @t, @d, @c)",
             ("@n", o.Kind != ObjKind.Missing ? o.Name : name), ("@t", type), ("@d", text), ("@c", DateTime.Now.ToString(SqlType.DateFmt, Inv)));
