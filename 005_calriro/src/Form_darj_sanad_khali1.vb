@@ -20,7 +20,8 @@ Public Class Form_darj_sanad_khali1
         ({"daramad1", "sanad"}), ({"nagde_vagozari_daryafty1", "code_s"}), ({"vosol_bargashti1", "code_s"}), ({"odat_chek_dayafti1", "code_s"}),
         ({"SoratAglam1", "IdSanad"}), ({"SoratAglam2", "code_ssanad"}), ({"DaramadTax1", "IdSanad"}), ({"DaramadTax2", "code_ssanad"}),
         ({"sanad2markazhazine", "code_s"}), ({"sanadmadarekpayvast", "code_s"}), ({"p_As_Pardakht_alalhasab", "sh_sanad"}),
-        ({"p_As_Pardakht_Hogog_sarbarg", "sh_sanad"}), ({"P_SanadPardakhtMaliyat", "IdSanad"})}
+        ({"p_As_Pardakht_Hogog_sarbarg", "sh_sanad"}), ({"P_SanadPardakhtMaliyat", "IdSanad"}), ({"darkhast1", "sanad"}), ({"Takhsis1", "sanad"}),
+        ({"pardakht1", "sanad"}), ({"PardakhtAmaliyat1", "code_s"})}
 
     Public Sub New()
         Dim row As FlowLayoutPanel = FormParts.TopRow(Me)
@@ -69,6 +70,10 @@ Public Class Form_darj_sanad_khali1
         If Fensaro.set_data.conImage IsNot Nothing AndAlso Fensaro.set_data.conImage.State = ConnectionState.Open Then
             batch &= vbLf & "update " & Fensaro.set_data.conImage.Database & ".dbo.zamayem set code_s=code_s+@count where code_s>@code_s and salmali=@salmali and " & UnitWhere
         End If
+        ' As the renumbering shifts them: daramadIRSabt keeps only the village code, and the payroll's
+        ' benefits header is moved where the database has it.
+        batch &= vbLf & "update daramadIRSabt set code_s=code_s+@count where code_s>@code_s and salmali=@salmali and code_dy=@code_dy"
+        batch &= vbLf & "if object_id('p_As_Pardakht_HogogMazya_sarbarg') is not null update p_As_Pardakht_HogogMazya_sarbarg set sh_sanad=sh_sanad+@count where sh_sanad>@code_s and salmali=@salmali and " & UnitWhere
         Try
             ParamExec(batch, "@count", count, "@code_s", CInt(Val(TextBox1.Text)))
         Catch ex As Exception

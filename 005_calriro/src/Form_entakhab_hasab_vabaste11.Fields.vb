@@ -2,9 +2,18 @@ Partial Public Class Form_entakhab_hasab_vabaste11
     ''' <summary>
     ''' The related parties (ertabat_zirgroh_vabaste_show) of this year and village that the caller's
     ''' condition (shart: the account's codes, optionally code_v) leaves; callers test dtab.Rows.Count.
+    ''' The account ledgers' condition names sanad2's codes: they get the parties the account's voucher
+    ''' lines carry, in the columns they read (0 party, 1 its name, 2 group, 4 code, 5 the tick).
     ''' </summary>
     Public Sub db_goroh_show()
-        dtab = objDbfunctions.FunQry("select * from ertabat_zirgroh_vabaste_show where salmali=" & Val(set_data.id_salmali) & " and ertabat > 0 and code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & shart & " order by code_groh,code_zirgroh", ClsFunction.DataType.DataTable)
+        If shart.Contains("sanad2.") Then
+            dtab = ParamTable("select distinct sanad2.code_zirgoroh as code_zirgroh, z.name_m, sanad2.code_goroh as code_groh, v.name_m as name_groh, cast(sanad2.code_goroh as nvarchar(10)) + cast(sanad2.code_zirgoroh as nvarchar(10)) as code_v, cast(0 as bit) as En" &
+                " from sanad2 left join zirgroh_vabaste as z on z.salmali=sanad2.salmali and z.code_groh=sanad2.code_goroh and z.code_m=sanad2.code_zirgoroh and z.code_a=sanad2.code_a and z.code_dy=sanad2.code_dy" &
+                " left join groh_vabaste as v on v.salmali=sanad2.salmali and v.code_m=sanad2.code_goroh and v.code_a=sanad2.code_a and v.code_dy=sanad2.code_dy" &
+                " where sanad2.salmali=@salmali and sanad2.code_a=@code_a and sanad2.code_sh=@code_sh and sanad2.code_b=@code_b and sanad2.code_da=@code_da and sanad2.code_dy=@code_dy and sanad2.code_goroh>0 " & shart & " order by code_groh, code_zirgroh")
+        Else
+            dtab = objDbfunctions.FunQry("select * from ertabat_zirgroh_vabaste_show where salmali=" & Val(set_data.id_salmali) & " and ertabat > 0 and code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & shart & " order by code_groh,code_zirgroh", ClsFunction.DataType.DataTable)
+        End If
         DataGridView1.DataSource = dtab
     End Sub
 
@@ -34,13 +43,27 @@ Partial Public Class Form_entakhab_hasab_vabaste11
     ''' the opening cheques' (Form_Kh_Aval_Bank_Bargashti_Sandog1) cells 10, 24 and 25 (12, 31, 32).
     ''' The deleted vouchers' grid (Form_sanad_ha1Del, noe 1) takes cells 2, 13, 14 and 19 to 21; the
     ''' received-cheques filter's boxes (its noe 1, 2, 11, 12) and the cheque books' party box
-    ''' (TextBoxX6, TextBoxX5) take the same with their group and party fields.
+    ''' (TextBoxX6, TextBoxX5) take the same with their group and party fields. The account ledgers
+    ''' (Form_Daftare_Hesab, Form_Daftare_Vabaste1, while their noe is 1) take its code and name
+    ''' (TextBox5, TextBox6) and group and party (g, z).
     ''' </summary>
     Private Sub entakhab()
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim r As DataRowView = CType(DataGridView1.CurrentRow.DataRow, DataRowView)
         Dim code As String = Trim(r("code_groh") & "") & Trim(r("code_zirgroh") & "")
         Dim g As Integer = Val(r("code_groh") & ""), z As Integer = Val(r("code_zirgroh") & "")
+        If Form_Daftare_Hesab.Visible And Form_Daftare_Hesab.noe = 1 Then
+            Form_Daftare_Hesab.TextBox5.Text = code : Form_Daftare_Hesab.TextBox6.Text = Trim(r("name_m") & "")
+            Form_Daftare_Hesab.g = g : Form_Daftare_Hesab.z = z
+            Close()
+            Exit Sub
+        End If
+        If Form_Daftare_Vabaste1.Visible And Form_Daftare_Vabaste1.noe = 1 Then
+            Form_Daftare_Vabaste1.TextBox5.Text = code : Form_Daftare_Vabaste1.TextBox6.Text = Trim(r("name_m") & "")
+            Form_Daftare_Vabaste1.g = g : Form_Daftare_Vabaste1.z = z
+            Close()
+            Exit Sub
+        End If
         If Form_Kh_Daryaft2.Visible And (noe = 1 Or noe = 2) Then
             If noe = 1 Then
                 Form_Kh_Daryaft2.t7.Text = code : Form_Kh_Daryaft2.t8.Text = Trim(r("name_m") & "")

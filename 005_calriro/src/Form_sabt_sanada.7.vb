@@ -199,7 +199,7 @@ Partial Public Class Form_sabt_sanada
                     ' Expense lines are posted with code_k raised by 3 over the source row. A
                     ' source code_k of 2 is written as 5, and the account code is built from that
                     ' raised value.
-                    cid1.Parameters.AddWithValue("@code_h", Form_tarif_hasab.code_hasab(6, Val(dt_budj.Rows(i).Item(1).ToString), Val(dt_budj.Rows(i).Item(2).ToString) + 3, Val(dt_budj.Rows(i).Item(3).ToString), Val(dt_budj.Rows(i).Item(4).ToString)))
+                    cid1.Parameters.AddWithValue("@code_h", Form_tarif_hasab.code_hasab(6, Val(dt_budj.Rows(i).Item(1).ToString) + 3, Val(dt_budj.Rows(i).Item(2).ToString), Val(dt_budj.Rows(i).Item(3).ToString), Val(dt_budj.Rows(i).Item(4).ToString)))
                     cid1.Parameters.AddWithValue("@code_g", 6)
                     cid1.Parameters.AddWithValue("@code_k", (Val(dt_budj.Rows(i).Item(1).ToString) + 3))
                     cid1.Parameters.AddWithValue("@code_m", Val(dt_budj.Rows(i).Item(2).ToString))
@@ -218,7 +218,7 @@ Partial Public Class Form_sabt_sanada
                     cid1.Parameters.AddWithValue("@mab_bas", Val(dt_budj.Rows(i).Item(10).ToString) * tedad_ragham_TabileArgamBeMelion)
                     ' code_h_m is the trimmed account code with code_mh appended, so it equals
                     ' code_h only when code_mh is empty.
-                    cid1.Parameters.AddWithValue("@code_h_m", Form_tarif_hasab.code_hasab(6, Val(dt_budj.Rows(i).Item(1).ToString), Val(dt_budj.Rows(i).Item(2).ToString) + 3, Val(dt_budj.Rows(i).Item(3).ToString), Val(dt_budj.Rows(i).Item(4).ToString)).ToString.Trim + code_mh)
+                    cid1.Parameters.AddWithValue("@code_h_m", Form_tarif_hasab.code_hasab(6, Val(dt_budj.Rows(i).Item(1).ToString) + 3, Val(dt_budj.Rows(i).Item(2).ToString), Val(dt_budj.Rows(i).Item(3).ToString), Val(dt_budj.Rows(i).Item(4).ToString)).ToString.Trim + code_mh)
                     cid1.Parameters.AddWithValue("@sh_fish", "")
                     cid1.Parameters.AddWithValue("@code_a", code_a)
                     cid1.Parameters.AddWithValue("@code_sh", code_sh)

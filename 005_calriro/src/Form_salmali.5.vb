@@ -390,6 +390,7 @@ tayid1:
                 Catch ex As Exception
                 End Try
             End If
+            AddLegalSlots(Trim(TextBoxX1.Text))
 
             If Fensaro.set_narmafzar.SystemAV = True Then
 

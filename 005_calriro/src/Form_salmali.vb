@@ -539,7 +539,6 @@ Partial Public Class Form_salmali
                 cmd_10.Parameters.AddWithValue("@code_da", code_da)
                 cmd_10.Parameters.AddWithValue("@code_dy", code_dy)
                 cmd_10.ExecuteNonQuery()
-                AddLegalSlots(Trim(TextBoxX1.Text))
             Else
                 'start first
                 Dim cmd_FIRST_12_ As New SqlClient.SqlCommand
@@ -752,7 +751,6 @@ Partial Public Class Form_salmali
                 cmd_FIRST_10.Parameters.AddWithValue("@code_da", code_da)
                 cmd_FIRST_10.Parameters.AddWithValue("@code_dy", code_dy)
                 cmd_FIRST_10.ExecuteNonQuery()
-                AddLegalSlots(1)
             End If
         End If
     End Sub
@@ -760,16 +758,18 @@ Partial Public Class Form_salmali
     ''' <summary>
     ''' The year's legal-action pair of slots (r 13 and 14), beside the returned-cheques pair (r 7 and
     ''' 8): the returned-cheques voucher (sabt_Form_Kh_Odat) and cashing (sabt_Form_Kh_Nagd) read them
-    ''' by name.
+    ''' by name. Every year the window makes gets them, in the group of the year's cheque slots (8 for
+    ''' a village, 9 otherwise).
     ''' </summary>
     Private Sub AddLegalSlots(ByVal salmali As Object)
-        For Each h As String() In {New String() {"13", "815004", "اسناد حقوقی", "15"}, New String() {"14", "816004", "طرف اسناد حقوقی", "16"}}
+        Dim g As Integer = If(set_narmafzar.NoeMali = 3, 8, 9)
+        For Each h As String() In {New String() {"13", g & "15004", "اسناد حقوقی", "15"}, New String() {"14", g & "16004", "طرف اسناد حقوقی", "16"}}
             Dim cmd_h As New SqlClient.SqlCommand("insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)", ClsFunction.setcon())
             cmd_h.Parameters.AddWithValue("@salmali", salmali)
             cmd_h.Parameters.AddWithValue("@r", CInt(h(0)))
             cmd_h.Parameters.AddWithValue("@code_h", h(1))
             cmd_h.Parameters.AddWithValue("@name_h", h(2))
-            cmd_h.Parameters.AddWithValue("@code_g", 8)
+            cmd_h.Parameters.AddWithValue("@code_g", g)
             cmd_h.Parameters.AddWithValue("@code_k", CInt(h(3)))
             cmd_h.Parameters.AddWithValue("@code_m", 4)
             cmd_h.Parameters.AddWithValue("@code_t", 0)

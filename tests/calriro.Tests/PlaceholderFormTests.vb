@@ -165,13 +165,14 @@ Public Class PlaceholderFormTests
         End Using
     End Sub
 
-    ' "درج سند خالی": two blank vouchers after voucher 1 move vouchers 2 and 3, with their lines, to 4
-    ' and 5; the activity report lists the insertion after voucher 1.
+    ' "درج سند خالی": two blank vouchers after voucher 1 move vouchers 2 and 3, with their lines and
+    ' the taxpayer terminal's record of voucher 3, to 4 and 5; the activity report lists the insertion
+    ' after voucher 1.
     <Fact>
     Public Sub BlankVouchersAreInsertedAfterAVoucher()
         Using w = AccountingWindow.Open()
             Dim y As Integer = set_data.id_salmali
-            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'; delete from daramadIRSabt where salmali=@y and code_dy='0'; insert into daramadIRSabt (salmali,code_s,code_dy) values (@y,3,'0')", args:={"@y", y})
             For Each s In {1, 2, 3}
                 Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'سند',1,'0','0','0','0','0')", args:={"@y", y, "@s", s, "@d", set_data.date_roze})
                 Exec("insert into sanad2 (salmali,code_s,r,code_g,code_k,code_m,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,1,1,1,1,@s,0,'0','0','0','0','0')", args:={"@y", y, "@s", s})
@@ -188,6 +189,7 @@ Public Class PlaceholderFormTests
             Dim numbers = Function(t As String) Query("select code_s from " & t & " where salmali=@y and code_dy='0' order by code_s", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
             Assert.True(numbers("sanad1").SequenceEqual({1, 4, 5}), String.Join(" / ", seen))
             Assert.Equal({1, 4, 5}, numbers("sanad2"))
+            Assert.Equal({5}, numbers("daramadIRSabt"))
             Assert.Equal(3D, CDec(Query("select mab_bad from sanad2 where salmali=@y and code_s=5 and code_dy='0'", args:={"@y", y}).Rows(0)(0)))
             Assert.True(Activity(w).Contains("درج سند:1"), String.Join(" / ", seen))
         End Using

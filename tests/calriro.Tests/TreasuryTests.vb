@@ -418,17 +418,36 @@ Public Class TreasuryTests
         End Try
     End Sub
 
-    ' Legal action (اقدام حقوقی) on a bounced cheque: in the returned-cheques window with "حقوقی کردن
-    ' سند" (r2) ticked, the bounced cheque ticked is under legal action ('hogogi') and Save books it to
-    ' the legal pair (the year's defaults 'اسناد حقوقی' and 'طرف اسناد حقوقی') and reverses its bounced pair.
+    ' Legal action (اقدام حقوقی) on a bounced cheque in a year the fiscal-year window made by copy: the
+    ' next year made (copied from this one), this year deleted and made again under its code and dates
+    ' (copied from the last year). In the returned-cheques window with "حقوقی کردن سند" (r2) ticked,
+    ' the bounced cheque ticked is under legal action ('hogogi') and Save books it to the legal pair
+    ' (the year's defaults 'اسناد حقوقی' and 'طرف اسناد حقوقی') and reverses its bounced pair.
     <Fact>
     Public Sub BouncedChequeIsTakenToLegalAction()
         set_narmafzar.system_daryaft = True
+        Dim made As Integer = 0
         Try
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
+                Dim year = Query("select shoro,payan from sal_mali where code=@y and code_dy='0'", args:={"@y", y}).Rows(0)
+                Dim seen = ClickThrough(w.Item("ایجادسالمالیToolStripMenuItem"),
+                    Sub(f)
+                        Press(f, "NewToolStripButton")
+                        made = CInt(Ctl(Of Control)(f, "TextBoxX1").Text)
+                        TypeIn(f, "TextBoxX2", "سال بعد آزمون")
+                        Press(f, "SaveToolStripButton")
+                        TypeIn(f, "TextBoxX1", y.ToString())
+                        Press(f, "ToolStripButton4")
+                        TypeIn(f, "TextBoxX1", y.ToString())
+                        TypeIn(f, "TextBoxX2", "سال از نو آزمون")
+                        TypeIn(f, "TextBoxX3", Trim(year(0) & ""))
+                        TypeIn(f, "TextBoxX4", Trim(year(1) & ""))
+                        Press(f, "SaveToolStripButton")
+                    End Sub)
+                Assert.True(Query("select * from sal_mali where code=@y and name=N'سال از نو آزمون' and code_dy='0'", args:={"@y", y}).Rows.Count = 1, String.Join(" / ", seen))
                 Exec("delete from odat_chek_dayafti1 where salmali=@y and code_dy='0'; delete from odat_chek_dayafti2 where salmali=@y and code_dy='0'", args:={"@y", y})
-                Dim seen = DepositedAndTaken(w, y, "r2")
+                seen.AddRange(DepositedAndTaken(w, y, "r2"))
                 seen.AddRange(ClickThrough(w.Item("عودتاسناددریافتیToolStripMenuItem"),
                     Sub(f)
                         TypeIn(f, "t4", "اقدام حقوقی")
@@ -449,6 +468,7 @@ Public Class TreasuryTests
             End Using
         Finally
             set_narmafzar.system_daryaft = False
+            Exec("delete from sal_mali where code=@c and code_dy='0'", args:={"@c", made})
         End Try
     End Sub
 
@@ -495,15 +515,15 @@ Public Class TreasuryTests
     ' and the related party of its account (F1 in column 9). The receipt lands in bank 111002001 (F1 in t5)
     ' from the income 'عوارض' (F1 in t9), whose related party Save asks for and F1 in t11 picks; Save posts
     ' it in a new voucher. The year's defaults hold the cheque accounts (off the balance sheet), as the
-    ' defaults window sets them.
+    ' defaults window sets them; the legal pair is the one the fiscal-year window made.
     Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing) As List(Of String)
         Dim gd As Integer = modPublic.CodeGDaramad
-        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0' and r not in (13,14)", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
         For Each d In {({"اسناد دریافتنی نزد صندوق", "1"}), ({"طرف اسناد دریافتنی نزد صندوق", "2"}), ({"اسناد دریافتنی نزد بانکها", "3"}), ({"طرف اسناد دریافتنی نزد بانکها", "4"}), ({"اسناد دریافتنی برگشتی", "5"}), ({"طرف اسناد دریافتنی برگشتی", "6"}), ({"اسناد حقوقی", "7"}), ({"طرف اسناد حقوقی", "8"})}
             Dim k As Integer = If(CInt(d(1)) Mod 2 = 1, 15, 16), m As Integer = (CInt(d(1)) + 1) \ 2
             Account(y, d(0), 9, k, m)
-            Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
+            If m < 4 Then Exec("insert into pish_farz (salmali,r,name_h,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,@r,@n,9,@k,@m,0,0,'0','0','0','0','0')", args:={"@y", y, "@r", 20 + CInt(d(1)), "@n", d(0), "@k", k, "@m", m})
         Next
         Account(y, "بانک ملی", 1, 11, 2, 1)
         Account(y, "اجاره", gd, 1, 2)

@@ -94,7 +94,7 @@ Public Class VillageBudgetTests
     ' Item 8: the approved current expense of a village's account (its expense group 7, a service
     ' function, code_k 2: code_k 1 has no related level in a village) is typed into its related sub-group (Form_Budget_M_Hazine_JariE99, column 11 of the approved expense
     ' window); registering the approved budget issues its voucher, which debits the approved revenue
-    ' (group 6) and credits the budget account of that expense.
+    ' (group 6) and credits the budget account of that expense (code_k raised by 3, its code with it).
     <Fact>
     Public Sub ApprovedBudgetVoucherCreditsTheTypedExpense()
         Dim kind As Integer = set_narmafzar.NoeMali
@@ -123,9 +123,9 @@ Public Class VillageBudgetTests
                         Typing(g, "3000000")
                     End Sub)
                 seen.AddRange(ClickThrough(w.Item("Mosavabekolli"), Sub(f) Press(f, "ButtonSabt"), Sub(s) Press(s, "NewToolStripButton")))
-                Dim lines = Query("select code_g,code_k,code_m,code_t,mab_bad,mab_bas from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' order by r", args:={"@y", y})
+                Dim lines = Query("select code_g,code_k,code_m,code_t,mab_bad,mab_bas,code_h from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' order by r", args:={"@y", y})
                 Dim got = String.Join(";", lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray.Select(Function(v) CDec(v).ToString("0")))))
-                Assert.True(got = "6/1/1/1/3000000/0;6/5/1/1/0/3000000", got & " / " & String.Join(" / ", seen))
+                Assert.True(got = "6/1/1/1/3000000/0/601001001001;6/5/1/1/0/3000000/605001001", got & " / " & String.Join(" / ", seen))
                 Clear(y)
             End Using
         Finally
