@@ -5885,15 +5885,22 @@ CREATE TABLE [dbo].[d_vorod_show] (
 GO
 
 -- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
--- (daryaft2), its state (vaziat), bank and dates; date_d, the date its latest stage is filtered on, is
--- the date it was received.
+-- (daryaft2, with the accounts, parties and bank its filter narrows by), its state (vaziat), bank and
+-- dates; date_d, the date its latest stage is filtered on, is the date it was received; the income
+-- account of its first share (daryaft_daramad) and the receipt's income party (daryaft1), as daryaft_show.
 CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
-SELECT d.sh_chek, d.sh_jari, d.mablag_chek, d.salmali, d.vaziat, d.code_a, d.code_sh, d.code_b, d.code_da, d.code_dy, d.date_chek, d.r,
+SELECT d.*,
        d.name_bank AS name_h_bank,
        (SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_groh = d.code_gv_h_a AND z.code_m = d.code_zv_h_a AND z.salmali = d.salmali AND z.code_a = d.code_a AND z.code_sh = d.code_sh
-           AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami, d.date_daryaft,
+           AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami,
        d.name_bank AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
-       d.id, d.code_d, d.noe_chek, d.shomare_parvand, d.saheb_chek, d.SharhChek
+       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_g_daramad_r],
+       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_k_daramad_r],
+       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_m_daramad_r],
+       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t_daramad_r],
+       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t2_daramad_r],
+       (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_gv_daramad],
+       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_zv_daramad]
 FROM dbo.daryaft2 AS d
 WHERE d.mablag_chek > 0
 GO

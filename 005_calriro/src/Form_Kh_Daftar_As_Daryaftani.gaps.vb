@@ -96,11 +96,11 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
 
     ''' <summary>
     ''' "فیلتر - F3": the filter dialog, whose Show (nomayesh) lists the register under its conditions,
-    ''' as Form_Kh_Vosol1's F3 opens Form_Kh_Vosol_Filter.
+    ''' as Form_Kh_Vosol1's F3 opens Form_Kh_Vosol_Filter; the window is kept, so print reads its
+    ''' conditions until "حذف فیلتر" clears them.
     ''' </summary>
     Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton4.Click
         Form_Kh_Daftar_As_Daryaftani_Filter.ShowDialog()
-        Form_Kh_Daftar_As_Daryaftani_Filter.Dispose()
     End Sub
 
     ''' <summary>"حذف فیلتر": drops the filter's conditions and lists the tab shown again.</summary>

@@ -19,6 +19,9 @@ Partial Public Class Form_sabt_sanada
         ds = New DataSet
         sdr.SelectCommand = New SqlClient.SqlCommand
         sdr.SelectCommand.Connection = ClsFunction.setcon
+        ' Ticked cheques whose receipts' vouchers booked them all leave no line: no voucher, as with none ticked.
+        Dim g = Form_Kh_AsnadSarrsidShodeh1.DataGridView1
+        If Not Enumerable.Range(0, g.RowCount).Any(Function(j) g.GetRow(j).Cells(0).Value = True AndAlso Not ReceiptPosted(Val(g.GetRow(j).Cells(34).Value.ToString))) Then Exit Function
 
         Dim v As Integer = 0
         Dim yy As Integer = 0

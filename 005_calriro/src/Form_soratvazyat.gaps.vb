@@ -79,4 +79,20 @@ Partial Public Class Form_soratvazyat
     Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton2.Click
         Close()
     End Sub
+
+    ''' <summary>
+    ''' Last, next, first and previous (ToolStripButton5, 6, 7, 8; previous from an empty number: the
+    ''' last): TextBox1 takes that statement of soratVazyat1, as Form_DaramadTax's do over DaramadTax1.
+    ''' </summary>
+    Private Sub ToolStripButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton5.Click, ToolStripButton6.Click, ToolStripButton7.Click, ToolStripButton8.Click
+        Try
+            DataGridView1.EndEdit()
+        Catch ex As Exception
+        End Try
+        Dim pick As String = If(sender Is ToolStripButton5 OrElse sender Is ToolStripButton8, "max(code_s)", "min(code_s)")
+        Dim bound As String = If(sender Is ToolStripButton6, " code_s > @bound and", If(sender Is ToolStripButton8, " code_s < @bound and", ""))
+        Dim dt = SoratTable("select " & pick & " from soratVazyat1 where" & bound & " salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy",
+                            "@bound", If(Trim(TextBox1.Text) = "" And sender Is ToolStripButton8, max_cod(), CInt(Val(TextBox1.Text))))
+        If Not IsDBNull(dt.Rows(0)(0)) Then TextBox1.Text = dt.Rows(0)(0).ToString
+    End Sub
 End Class

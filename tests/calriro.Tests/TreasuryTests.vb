@@ -261,7 +261,7 @@ Public Class TreasuryTests
     ' date; ticked, it makes the document (daryaft1kh Noe 0) and links the cheque. Its receipt's voucher
     ' booked it (debit the cheques at the cashbox with its related party, credit their contra account)
     ' with the cash (debit the bank, credit the income with the party picked in t11), so Save books it
-    ' no second time.
+    ' no second time and, with no line to write, writes no voucher, as with no cheque ticked.
     <Fact>
     Public Sub ChequeNotYetDueIsBookedAtTheCashbox()
         set_narmafzar.system_daryaft = True
@@ -270,6 +270,8 @@ Public Class TreasuryTests
                 Dim y As Integer = set_data.id_salmali
                 Exec("delete from daryaft1kh where salmali=@y and code_dy='0'", args:={"@y", y})
                 Dim seen = ReceivedCheque(w, y)
+                Dim vouchers = Function() Query("select count(*) from sanad1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0)(0).ToString()
+                Dim before = vouchers()
                 seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem4"),
                     Sub(f)
                         TypeIn(f, "t3", "چکهای اجاره")
@@ -285,12 +287,11 @@ Public Class TreasuryTests
                     End Sub,
                     Sub(v) Press(v, "NewToolStripButton")))
                 Dim doc = Query("select h.sanad, d.IdKh from daryaft1kh h join daryaft2 d on d.IdKh=h.code_d and d.salmali=h.salmali where h.Noe=0 and h.salmali=@y and h.code_dy='0' and d.sh_chek='123456'", args:={"@y", y})
-                Assert.True(doc.Rows.Count = 1 AndAlso Val(doc.Rows(0)("sanad").ToString()) > 0, String.Join(" / ", seen))
+                Assert.True(doc.Rows.Count = 1 AndAlso Val(doc.Rows(0)("sanad").ToString()) = 0, String.Join(" / ", seen))
+                Assert.Equal(before, vouchers())
                 Dim receipt As Integer = CInt(Val(Query("select sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0)(0).ToString()))
                 Dim gd As Integer = modPublic.CodeGDaramad
                 Assert.Equal({"1-11-2:250000:0", gd & "-1-3:0:250000/5-1", "9-15-1:400000:0/3-1", "9-16-1:0:400000"}, VoucherLines(y, receipt, "دریافت"))
-                Dim booked = Query("select sum(mab_bad) from sanad2 where salmali=@y and code_dy='0' and code_g=9 and code_k=15 and code_m=1 and (code_s=@a or code_s=@b)", args:={"@y", y, "@a", receipt, "@b", CInt(Val(doc.Rows(0)("sanad").ToString()))})
-                Assert.Equal("400000", CDec(booked.Rows(0)(0)).ToString("0"))
             End Using
         Finally
             set_narmafzar.system_daryaft = False
@@ -495,8 +496,9 @@ Public Class TreasuryTests
     ' and the related party of its account (F1 in column 9). The receipt lands in bank 111002001 (F1 in t5)
     ' from the income 'عوارض' (F1 in t9), whose related party Save asks for and F1 in t11 picks; Save posts
     ' it in a new voucher. The year's defaults hold the cheque accounts (off the balance sheet), as the
-    ' defaults window sets them.
-    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing) As List(Of String)
+    ' defaults window sets them. parties: further cheques of 100,000 (123457 on), each in a row made from
+    ' the first ("ایجاد سطر" on it), typed, with its income and related party 3-p picked.
+    Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional parties As Integer() = Nothing) As List(Of String)
         Dim gd As Integer = modPublic.CodeGDaramad
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0'", args:={"@y", y})
         If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
@@ -511,8 +513,14 @@ Public Class TreasuryTests
         ' The bank and branch (the banks window's tables), the related party of the cheques account and
         ' that of the income 'عوارض', as the chart keeps them.
         Exec("delete from zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,N'کریمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,@g,1,3,0,0,1,@h,'51','0','0','0','0','0')", args:={"@y", y, "@g", gd, "@h", gd & "01003"})
+        If parties IsNot Nothing Then Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,2,N'رحیمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,2,9,15,1,0,0,1,'915001','32','0','0','0','0','0')", args:={"@y", y})
         Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1")
-        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"),
+        parties = If(parties, New Integer() {})
+        Dim further As New List(Of Action(Of Form))
+        For Each p In parties
+            further.AddRange(New Action(Of Form)() {Sub(x) Picking(x, gd & "01002"), Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = CStr(p))})
+        Next
+        Return ClickThrough(w.Item("دریافتToolStripMenuItem1"), New Action(Of Form)() {
             Sub(f)
                 TypeIn(f, "t2", set_data.date_roze)
                 TypeIn(f, "t15", "اجاره")
@@ -532,12 +540,25 @@ Public Class TreasuryTests
                     g.CurrentCell = g.Rows(0).Cells(c)
                     Key(g, Keys.F1)
                 Next
+                For i As Integer = 1 To parties.Length
+                    g.CurrentCell = g.Rows(0).Cells(2)
+                    g.CurrentCell.Selected = True
+                    Press(f, "ToolStripMenuItem5")
+                    For Each cell In {({2, "100000"}), ({3, CStr(123456 + i)}), ({4, If(due, (ThisShamsiYear + 1) & "/01/15")}), ({5, "7788"})}
+                        g.CurrentCell = g.Rows(i).Cells(CInt(cell(0)))
+                        Typing(g, CStr(cell(1)))
+                    Next
+                    For Each c In {7, 9}
+                        g.CurrentCell = g.Rows(i).Cells(c)
+                        Key(g, Keys.F1)
+                    Next
+                Next
                 Press(f, "SaveToolStripButton")
-            End Sub,
+            End Sub}.Concat(New Action(Of Form)() {
             Sub(p) Picking(p, "111002001"), Sub(p) Picking(p, gd & "01003"), party,
             Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "91"),
-            Sub(p) Picking(p, gd & "01002"), party,
-            Sub(v) Press(v, "NewToolStripButton"))
+            Sub(p) Picking(p, gd & "01002"), party}).Concat(further).Concat(New Action(Of Form)() {
+            Sub(v) Press(v, "NewToolStripButton")}).ToArray())
     End Function
 
     ' The lines a treasury document booked in voucher code_s (noe_atf names the kind): account, debit, credit
@@ -697,6 +718,42 @@ Public Class TreasuryTests
                     Sub(flt) ChequeNumbers(flt, "200000", "300000")))
                 Assert.True(listed.Count = 4, String.Join(" / ", seen))
                 Assert.Equal({"", "123456:400000", "", "123456:400000"}, listed.ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The register's filter by related party (F1 in t13 and t15 pick 3-1 as both ends): of three cheques
+    ' received, the register lists the two of that party, and its print (F6) after it prints those two.
+    <Fact>
+    Public Sub ReceivedChequesRegisterFilterByPartyHoldsForItsPrint()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim seen = ReceivedCheque(w, y, parties:={1, 2})
+                Dim listed As String = Nothing, printed As String = Nothing
+                Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = "1")
+                seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
+                    Sub(f)
+                        Key(f, Keys.F3)
+                        listed = String.Join("|", Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(4)).OrderBy(Function(n) n))
+                        Key(f, Keys.F6)
+                    End Sub,
+                    Sub(flt)
+                        Key(Ctl(Of Control)(flt, "t13"), Keys.F1)
+                        Key(Ctl(Of Control)(flt, "t15"), Keys.F1)
+                        Press(flt, "ToolStripButton1")
+                    End Sub,
+                    party, party,
+                    Sub(g)
+                        Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
+                        Dim data = viewer.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).First(Function(t) t IsNot Nothing AndAlso t.Columns.Contains("sh_chek"))
+                        printed = String.Join("|", data.Rows.Cast(Of DataRow).Select(Function(r) r("sh_chek").ToString().Trim()).OrderBy(Function(n) n))
+                    End Sub))
+                Assert.True(listed = "123456|123457", listed & " / " & String.Join(" / ", seen))
+                Assert.Equal(listed, printed)
             End Using
         Finally
             set_narmafzar.system_daryaft = False
