@@ -72,10 +72,12 @@ Partial Public Class Form_Kh_Pardakht1
     End Sub
 
     ''' <summary>
-    ''' The current cheque line's accounts are shown under the grid; an edited line is saved
-    ''' (sabt2), as the account picker does after filling it.
+    ''' The current cheque line's accounts are shown under the grid, which is open to edits while
+    ''' the payment has no voucher (t4), as on Form_Kh_Daryaft2; an edited line is saved (sabt2),
+    ''' as the account picker does after filling it.
     ''' </summary>
     Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter, DataGridView1.CellClick
+        If Val(t4.Text) = 0 Then DataGridView1.ReadOnly = False
         enter_moshkhat()
     End Sub
 
@@ -205,7 +207,7 @@ Partial Public Class Form_Kh_Pardakht1
     ''' </summary>
     Private Sub t7_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t7.KeyUp, t11.KeyUp
         If e.KeyCode <> Keys.F1 Then Exit Sub
-        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Then Exit Sub
+        If Val(t4.Text) <> 0 Or SaveToolStripButton.Enabled = False Or CType(sender, Control).Enabled = False Then Exit Sub
         Dim payer As Boolean = sender Is t7
         If payer Then
             Form_entakhab_hasab_vabaste11.PickFor(1, code_g_daryaftkonande, code_k_daryaftkonande, code_m_daryaftkonande, code_t_daryaftkonande, code_t2_daryaftkonande)

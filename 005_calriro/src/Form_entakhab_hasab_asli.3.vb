@@ -810,6 +810,7 @@ Partial Public Class Form_entakhab_hasab_asli
                         Form_Kh_Pardakht1.code_gv_daramad = 0
                         Form_Kh_Pardakht1.code_zv_daramad = 0
                         Form_Kh_Pardakht1.sabt1()
+                        Form_Kh_Pardakht1.t11.Enabled = True
                         Close()
                         Exit Sub
                     End If

@@ -131,8 +131,9 @@ Partial Public Class Form_sabt_sanada
     ''' Posts payment t1 of Form_Kh_Pardakht1: its cash amount (pardakht1.mablag_nagd) is a debit on
     ''' the recipient (code_*_daramad, t9) and a credit on the payer (code_*_daryaftkonande, t5), the
     ''' receipt's cash lines reversed; each of its cheques (pardakht2 of this payment and
-    ''' kind) is a debit on the cheque's account (code_*_h_a) and a credit on its counter account
-    ''' (code_*_t_a, or the paying bank account when none is set), carrying the cheque number. Lines
+    ''' kind) is a debit on its recipient (code_*_t_a, or the paying bank account when none is set)
+    ''' and a credit on "اسناد پرداختنی" (pish_farz r 33), which its pass (sabt_Form_Kh_PardakhtAmaliyat)
+    ''' debits against the paying account (code_*_h_a), carrying the cheque number. Lines
     ''' are marked noe_atf پرداخت and sh_atf = t1, what Form_Kh_Pardakht1 deletes when the posting is
     ''' undone; the payment then stores the voucher number (pardakht1.sanad, t4).
     ''' </summary>
@@ -151,8 +152,10 @@ Partial Public Class Form_sabt_sanada
                           If Num(l, "code_g_t_a") <> 0 Then Return Num(l, "code_" & level & "_t_a")
                           Return Num(l, "code_" & level & "_bank")
                       End Function
+        Dim pf As DataTable = QueryTable("select * from pish_farz where r=33 and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
+        Dim payable As DataRow = If(pf.Rows.Count > 0, pf.Rows(0), pf.NewRow())
         For Each l As DataRow In lines.Rows
-            If Not test_hasab(Num(l, "code_g_h_a"), Num(l, "code_k_h_a"), Num(l, "code_m_h_a"), Num(l, "code_t_h_a"), Num(l, "code_t2_h_a"), "") Then Return False
+            If Not test_hasab(Num(payable, "code_g"), Num(payable, "code_k"), Num(payable, "code_m"), Num(payable, "code_t"), Num(payable, "code_t2"), "اسناد پرداختنی") Then Return False
             If Not test_hasab(counter(l, "g"), counter(l, "k"), counter(l, "m"), counter(l, "t"), counter(l, "t2"), "") Then Return False
         Next
         Dim sanad, r As Integer
@@ -176,15 +179,14 @@ Partial Public Class Form_sabt_sanada
             Dim amount As Decimal = CDec(Val(l("mablag_chek").ToString))
             Dim sharh As String = "پرداخت" & Trim(Form_Kh_Pardakht1.t1.Text) & " - چک " & Trim(l("sh_chek").ToString)
             If Trim(l("SharhChek").ToString) <> "" Then sharh = sharh & " - " & Trim(l("SharhChek").ToString)
-            InsertLine(sanad, r, Num(l, "code_g_h_a"), Num(l, "code_k_h_a"), Num(l, "code_m_h_a"), Num(l, "code_t_h_a"), Num(l, "code_t2_h_a"),
-                       Num(l, "code_gv_h_a"), Num(l, "code_zv_h_a"), Num(l, "code_m1_h_a"), Num(l, "code_m2_h_a"), Num(l, "code_m3_h_a"),
-                       sharh, amount, 0, Trim(l("sh_chek").ToString), code_d, "پرداخت")
-            r += 1
             Dim hasCounter As Boolean = Num(l, "code_g_t_a") <> 0
             InsertLine(sanad, r, counter(l, "g"), counter(l, "k"), counter(l, "m"), counter(l, "t"), counter(l, "t2"),
                        IIf(hasCounter, Num(l, "code_gv_t_a"), 0), IIf(hasCounter, Num(l, "code_zv_t_a"), 0),
                        IIf(hasCounter, Num(l, "code_m1_t_a"), 0), IIf(hasCounter, Num(l, "code_m2_t_a"), 0), IIf(hasCounter, Num(l, "code_m3_t_a"), 0),
-                       sharh, 0, amount, Trim(l("sh_chek").ToString), code_d, "پرداخت")
+                       sharh, amount, 0, Trim(l("sh_chek").ToString), code_d, "پرداخت")
+            r += 1
+            InsertLine(sanad, r, Num(payable, "code_g"), Num(payable, "code_k"), Num(payable, "code_m"), Num(payable, "code_t"), Num(payable, "code_t2"),
+                       0, 0, 0, 0, 0, sharh, 0, amount, Trim(l("sh_chek").ToString), code_d, "پرداخت")
             r += 1
         Next
         QueryTable("update pardakht1 set sanad=@sanad where code_d=@code_d and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@sanad", sanad.ToString, "@code_d", code_d)

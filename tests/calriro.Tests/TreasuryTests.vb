@@ -38,9 +38,9 @@ Public Class TreasuryTests
     End Sub
 
     ' A cash payment (پرداخت): cash ticked and its amount typed make the header; the payer (a bank
-    ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9. Save asks for
-    ' the recipient's related party, which F1 in t11 picks; Save then books it in a new voucher, debit
-    ' recipient (with its party) and credit payer.
+    ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9, which opens
+    ' the recipient's related-party box t11. Save asks for that party, which F1 in t11 picks; Save then
+    ' books it in a new voucher, debit recipient (with its party) and credit payer.
     <Fact>
     Public Sub CashPaymentIsSavedWithItsRecipientInItsVoucher()
         set_narmafzar.system_daryaft = True
@@ -65,6 +65,7 @@ Public Class TreasuryTests
                             Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Press(f, "SaveToolStripButton")
+                            Assert.True(Ctl(Of Control)(f, "t11").Enabled, "the recipient's party box is closed")
                             Raise(Ctl(Of Control)(f, "t11"), "OnKeyUp", New KeyEventArgs(Keys.F1))
                             Assert.Equal("رضایی", Ctl(Of Control)(f, "t12").Text)
                             Press(f, "SaveToolStripButton")
@@ -97,16 +98,18 @@ Public Class TreasuryTests
         End Try
     End Sub
 
-    ' A payment partly by cheque (the grid's new row, its amount, number and date typed) is saved; the
-    ' cheque then waits for cashing:
-    ' the payment cheques' operations window (پاس), loaded, lists it with its payer and recipient.
+    ' Payments by cheque: a cash payment is saved; after New the next one, partly by cheque (the grid's
+    ' new row, its amount, number and date typed), is saved too, its cheque left on the payable (debit
+    ' recipient, credit "اسناد پرداختنی"). The payment cheques' operations window (پاس), loaded, lists the
+    ' cheque with its payer and recipient; ticked and saved as cashed, its voucher debits the payable
+    ' and credits the paying bank: the payable is cleared and the bank pays all that the recipient got.
     <Fact>
-    Public Sub IssuedChequeIsListedForCashing()
+    Public Sub IssuedChequeIsListedForCashingAndItsPassClearsThePayable()
         set_narmafzar.system_daryaft = True
         Try
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
-                Exec("delete from pardakht1 where salmali=@y and code_dy='0'; delete from pardakht2 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat1 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat2 where salmali=@y and code_dy='0'", args:={"@y", y})
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'; delete from pardakht2 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat1 where salmali=@y and code_dy='0'; delete from PardakhtAmaliyat2 where salmali=@y and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_g=8 and code_k=3 and code_m=9 and code_dy='0'", args:={"@y", y})
                 If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
                 Account(y, "بانک ملی", 1, 11, 2, 1)
                 Account(y, "لوازم اداری", 8, 3, 9)
@@ -119,13 +122,19 @@ Public Class TreasuryTests
                 Next
                 Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
                     Sub(f)
+                        Dim cash = Sub(amount As String)
+                                       TypeIn(f, "t15", "خرید لوازم")
+                                       Ctl(Of CheckBox)(f, "ch1").Checked = True
+                                       TypeIn(f, "t13", amount)
+                                       Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
+                                       Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                                       Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                                   End Sub
                         Try
-                            TypeIn(f, "t15", "خرید لوازم")
-                            Ctl(Of CheckBox)(f, "ch1").Checked = True
-                            TypeIn(f, "t13", "100000")
-                            Raise(Ctl(Of Control)(f, "t13"), "OnKeyUp", New KeyEventArgs(Keys.D0))
-                            Raise(Ctl(Of Control)(f, "t5"), "OnKeyUp", New KeyEventArgs(Keys.F1))
-                            Raise(Ctl(Of Control)(f, "t9"), "OnKeyUp", New KeyEventArgs(Keys.F1))
+                            cash("50000")
+                            Press(f, "SaveToolStripButton")
+                            Press(f, "NewToolStripButton")
+                            cash("100000")
                             Press(f, "ToolStripMenuItem5")
                             Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                             For Each cell In {({3, "200000"}), ({4, "777"}), ({5, ThisShamsiYear & "/12/01"})}
@@ -139,16 +148,32 @@ Public Class TreasuryTests
                     End Sub,
                     Sub(p) Picking(p, "111002001"),
                     Sub(p) Picking(p, "803009"),
+                    Sub(v) Press(v, "NewToolStripButton"),
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(p) Picking(p, "803009"),
                     Sub(v) Press(v, "NewToolStripButton"))
+                Dim paid = Query("select sanad from pardakht1 where salmali=@y and code_dy='0' order by code_d", args:={"@y", y})
+                Assert.True(paid.Rows.Count = 2 AndAlso Val(paid.Rows(1)(0) & "") > 0, String.Join(" / ", seen))
+                Assert.Equal({"8-3-9:100000:0", "1-11-2:0:100000", "8-3-9:200000:0", "2-12-1:0:200000"}, VoucherLines(y, CInt(Val(paid.Rows(1)(0) & "")), "پرداخت"))
                 Dim listed As List(Of String()) = Nothing
                 seen.AddRange(ClickThrough(w.Item("تعریفشرکتToolStripMenuItem"),
                     Sub(f)
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
                         Press(f, "ButtonX1")
-                        listed = Rows(Ctl(Of DataGridView)(f, "DataGridView1"))
-                    End Sub))
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        listed = Rows(g)
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "777").Cells(6)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
                 Assert.True(listed IsNot Nothing AndAlso listed.Count = 1, String.Join(" / ", seen))
                 Assert.Equal({"200000", "777", ThisShamsiYear & "/12/01", "111002001", "803009", "بانک ملی", "لوازم اداری"},
                              {1, 2, 3, 7, 8, 15, 16}.Select(Function(i) listed(0)(i)).ToArray())
+                Dim vouchers = paid.Rows.Cast(Of DataRow).Select(Function(r) Val(r(0) & "")).Concat(Query("select code_s from PardakhtAmaliyat1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) Val(r(0) & ""))).ToArray()
+                Assert.True(vouchers.Length = 3 AndAlso vouchers(2) > 0, String.Join(" / ", seen))
+                Dim balances = Query("select code_g, code_k, code_m, sum(mab_bad), sum(mab_bas) from sanad2 where salmali=@y and code_dy='0' and code_s in (@a,@b,@c) group by code_g, code_k, code_m order by code_g, code_k, code_m", args:={"@y", y, "@a", vouchers(0), "@b", vouchers(1), "@c", vouchers(2)})
+                Assert.Equal({"1-11-2:-350000", "2-12-1:0", "8-3-9:350000"}, balances.Rows.Cast(Of DataRow).Select(Function(r) Val(r(0) & "") & "-" & Val(r(1) & "") & "-" & Val(r(2) & "") & ":" & (CDec(r(3)) - CDec(r(4))).ToString("0")).ToArray())
             End Using
         Finally
             set_narmafzar.system_daryaft = False
