@@ -6230,11 +6230,13 @@ GO
 
 -- Work-time items (karkard) in force in month @sal_rooz/@mah_rooz: the last issue up to that month
 -- of each item per employment type. Callers read 0 code_makhfi, 9 name_karkard, 13 noe_karkard (day,
--- hour or minute) and filter by code_estekhdam, olaviat and the organisation codes.
+-- hour or minute) and filter by code_estekhdam, olaviat and the organisation codes; the leave types'
+-- work-item picker (F1_Frm_Av_karkard) shows the employment type's name (noe_estekhdam).
 CREATE PROCEDURE [dbo].[karkard_Ev_Etelaate_Mahane] (@sal_rooz int, @mah_rooz int) AS
 SELECT k.code_makhfi, k.code_estekhdam, k.sale_sodor, k.mahe_sodor, k.sale_ejra, k.mahe_ejra,
        k.estegrar, k.entegal, k.anbashtgar, k.name_karkard, k.moavage, m.olaviat, k.Sabt, k.noe_karkard,
-       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
+       k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy,
+       (SELECT TOP (1) e.noe_estekhdam FROM dbo.p_estekhdam AS e WHERE e.code_estekhdam = k.code_estekhdam AND e.code_a = k.code_a AND e.code_sh = k.code_sh AND e.code_b = k.code_b AND e.code_da = k.code_da AND e.code_dy = k.code_dy) AS noe_estekhdam
 FROM dbo.p_av_karkard_khososiat AS k
      INNER JOIN dbo.p_av_karkard AS m ON m.name_karkard = k.name_karkard AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
 WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
@@ -6935,14 +6937,17 @@ SELECT b.*,
 FROM dbo.[p_av_moarefi_morakhasi] AS b
 GO
 
--- The severance reserve items with their account, one row per fiscal year (salmali) whose chart holds
--- it (NULL when none). D_Frm_Av_Sanavat writes its items without a council's codes and looks their
--- accounts up in every council's chart: such an item takes its account from any chart that holds it.
+-- The severance reserve items with their account, one row per fiscal year (salmali) of each council
+-- (p_sal_mali, whose year codes are numbered per council) and that council's codes: D_Frm_Av_Sanavat
+-- writes its items without a council's codes, and lists them for the year and council in session, with
+-- the account of that council's chart (NULL when it holds none).
 CREATE VIEW [dbo].[p_av_moarefi_Sanavat_show] AS
-SELECT DISTINCT b.*, h.code_h, h.name_m AS [name_h], h.salmali
+SELECT DISTINCT b.name_Sanavat, b.noe_Sanavat, b.code_t, b.code_m, b.code_k, b.code_g, b.Sabt, b.flag, b.olaviat, b.parameter,
+       y.code_a, y.code_sh, y.code_b, y.code_da, y.code_dy, h.code_h, h.name_m AS [name_h], y.code AS [salmali]
 FROM dbo.[p_av_moarefi_Sanavat] AS b
+     CROSS JOIN dbo.p_sal_mali AS y
      LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = 0
-       AND h.code_a = ISNULL(b.code_a, h.code_a) AND h.code_sh = ISNULL(b.code_sh, h.code_sh) AND h.code_b = ISNULL(b.code_b, h.code_b) AND h.code_da = ISNULL(b.code_da, h.code_da) AND h.code_dy = ISNULL(b.code_dy, h.code_dy)
+       AND h.salmali = y.code AND h.code_a = y.code_a AND h.code_sh = y.code_sh AND h.code_b = y.code_b AND h.code_da = y.code_da AND h.code_dy = y.code_dy
 GO
 
 CREATE VIEW [dbo].[p_av_moarefi_vam_show] AS
@@ -7176,13 +7181,16 @@ FROM dbo.[p_poste_sazemani] AS b
 GO
 
 -- Each employment type of a severance reserve item (written, as the item, without a council's codes)
--- with its account in the chart as p_av_moarefi_Sanavat_show gives it and the type's name.
+-- as p_av_moarefi_Sanavat_show gives the item: for each year of each council that has the type (code
+-- and name in p_estekhdam, numbered per council), with the council's codes and the account of its chart.
 CREATE VIEW [dbo].[p_sanavat_estekhdam_show] AS
-SELECT DISTINCT b.*, h.code_h, h.name_m AS [name_h], h.salmali,
-       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE x.[code_estekhdam] = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [noe_estekhdam]
+SELECT DISTINCT b.name_Sanavat, b.code_estekhdam, b.code_t, b.code_m, b.code_k, b.code_g,
+       y.code_a, y.code_sh, y.code_b, y.code_da, y.code_dy, h.code_h, h.name_m AS [name_h], y.code AS [salmali], e.noe_estekhdam
 FROM dbo.[p_sanavat_estekhdam_hesab] AS b
+     INNER JOIN dbo.p_estekhdam AS e ON e.code_estekhdam = b.code_estekhdam
+     INNER JOIN dbo.p_sal_mali AS y ON y.code_a = e.code_a AND y.code_sh = e.code_sh AND y.code_b = e.code_b AND y.code_da = e.code_da AND y.code_dy = e.code_dy
      LEFT OUTER JOIN dbo.code_hasab AS h ON h.code_g = b.code_g AND h.code_k = b.code_k AND h.code_m = b.code_m AND h.code_t = b.code_t AND h.code_t2 = 0
-       AND h.code_a = ISNULL(b.code_a, h.code_a) AND h.code_sh = ISNULL(b.code_sh, h.code_sh) AND h.code_b = ISNULL(b.code_b, h.code_b) AND h.code_da = ISNULL(b.code_da, h.code_da) AND h.code_dy = ISNULL(b.code_dy, h.code_dy)
+       AND h.salmali = y.code AND h.code_a = y.code_a AND h.code_sh = y.code_sh AND h.code_b = y.code_b AND h.code_da = y.code_da AND h.code_dy = y.code_dy
 GO
 
 -- An organisation with its branch (p_shobe, by code_shobe): the branch's name, number and account.
@@ -7200,11 +7208,15 @@ SELECT b.*,
 FROM dbo.[p_sazeman] AS b
 GO
 
+-- Countries, their provinces and the provinces' cities joined outward (A_Frm_Shahr's provinces and
+-- cities tabs, Frm_liste_shahrha): a country with no province has a NULL code_ostan, a province with
+-- no city a NULL code_shahr, which those readers leave out where they list the lower level.
 CREATE VIEW [dbo].[p_shahr_show] AS
-SELECT b.*,
-       (SELECT TOP (1) x.[name_keshvar] FROM dbo.[p_keshvar] AS x WHERE x.[code_keshvar] = b.[code_keshvar]) AS [name_keshvar],
-       (SELECT TOP (1) x.[name_ostan] FROM dbo.[p_ostan] AS x WHERE x.[code_keshvar] = b.[code_keshvar] AND x.[code_ostan] = b.[code_ostan]) AS [name_ostan]
-FROM dbo.[p_shahr] AS b
+SELECT CAST(k.code_keshvar AS int) AS [code_keshvar], CAST(o.code_ostan AS int) AS [code_ostan], b.code_shahr, b.name_shahr, b.pish_shomare_shahr, b.Sabt, b.flag, b.Masafat,
+       b.code_a, b.code_sh, b.code_b, b.code_da, b.code_dy, k.name_keshvar, o.name_ostan
+FROM dbo.[p_keshvar] AS k
+     LEFT OUTER JOIN dbo.[p_ostan] AS o ON o.code_keshvar = k.code_keshvar
+     LEFT OUTER JOIN dbo.[p_shahr] AS b ON b.code_keshvar = o.code_keshvar AND b.code_ostan = o.code_ostan
 GO
 
 -- A branch with its account's code, name and fiscal year in the chart, one row per year, as p_bank_show.

@@ -171,6 +171,9 @@ Partial Public Class A_Frm_Etelaate_Bime
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' The designer makes the branch box as TextboxX_chekadAll6; the insurer picker
+        ' (F1_Frm_Sazeman, "Form_kargah") reaches it as TextboxX_fensaroAll6: one control.
+        TextboxX_fensaroAll6 = TextboxX_chekadAll6
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -78,6 +78,28 @@ Partial Public Class D_Frm_Av_Sanavat
         End If
     End Sub
 
+    ''' <summary>
+    ''' The severance views give a row for each year of each council (their items carry no council):
+    ''' the lists take the year and, through InCouncil, the council in session.
+    ''' </summary>
+    Private Const InCouncil As String = " and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+
+    Private Function CouncilRows(ByVal sql As String) As DataTable
+        Dim cmd As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+        Dim rows As New DataTable
+        Try
+            Dim da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(rows)
+        Catch ex As Exception
+        End Try
+        Return rows
+    End Function
+
     Private Sub dg_show_Sanavat()
         Dim s4 As String
         Dim dt1 As DataTable = New DataTable
@@ -92,7 +114,7 @@ Partial Public Class D_Frm_Av_Sanavat
             s4 = " where (salmali='" & set_data.id_salmali & "' or salmali is null) "
         End If
 
-        dt1 = objDbfunctions.FunQry("SELECT name_Sanavat,noe_Sanavat,code_h,name_h from p_av_moarefi_Sanavat_show " & s1 & s4 & " ORDER BY olaviat ", ClsFunction.DataType.DataTable)
+        dt1 = CouncilRows("SELECT name_Sanavat,noe_Sanavat,code_h,name_h from p_av_moarefi_Sanavat_show " & s1 & s4 & InCouncil & " ORDER BY olaviat ")
         DataGridView2.AutoGenerateColumns = False
         DataGridView2.DataSource = dt1
         DataGridView2.Columns(0).DataPropertyName = "name_Sanavat"

@@ -202,9 +202,9 @@ Partial Public Class D_Frm_Av_Sanavat
         End Try
         ' With no definition name the grid stays unbound, since DataSource was cleared just above.
         If Trim(TextBoxX6.Text) = "" Then Exit Sub
-        ' Rows for the current fiscal year, or with no year, are shown. s2 adds the
-        ' employment-type filter.
-        dt = objDbfunctions.FunQry("SELECT code_estekhdam,noe_estekhdam,code_h,name_h from p_sanavat_estekhdam_show where (name_sanavat=N'" & Trim(TextBoxX6.Text).Replace("'", "''") & "') and (salmali='" & set_data.id_salmali & "' or salmali is null)  " & s2 & "  ", ClsFunction.DataType.DataTable)
+        ' Rows for the current fiscal year, or with no year, of the council in session are shown.
+        ' s2 adds the employment-type filter.
+        dt = CouncilRows("SELECT code_estekhdam,noe_estekhdam,code_h,name_h from p_sanavat_estekhdam_show where (name_sanavat=N'" & Trim(TextBoxX6.Text).Replace("'", "''") & "') and (salmali='" & set_data.id_salmali & "' or salmali is null)  " & InCouncil & s2 & "  ")
 
         ' Columns are bound by index to the designer's columns, so their order must stay
         ' code_estekhdam, noe_estekhdam, code_h, name_h.

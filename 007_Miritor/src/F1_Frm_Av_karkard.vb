@@ -20,8 +20,8 @@ Public Class F1_Frm_Av_karkard
 
        
         ' The table is fetched again on every call, so the filter in s1 has to be reapplied each
-        ' time.
-        dt.DefaultView.RowFilter = s1
+        ' time, after the council in session (the procedure gives every council's items).
+        dt.DefaultView.RowFilter = "code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & If(s1 = "", "", " and " & s1)
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = dt
         ' These indexes follow the Designer column order. selection() reads cells 2 and 3 by

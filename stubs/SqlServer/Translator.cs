@@ -157,7 +157,7 @@ public sealed partial class Engine
                     {
                         var sql = TExpr(se.Expression, scope, out var t);
                         string name = se.ColumnName?.Value;
-                        if (name == null && se.Expression is ColumnReferenceExpression cr && cr.MultiPartIdentifier != null) name = cr.MultiPartIdentifier.Identifiers.Last().Value;
+                        if (name == null && Unparen(se.Expression) is ColumnReferenceExpression cr && cr.MultiPartIdentifier != null) name = cr.MultiPartIdentifier.Identifiers.Last().Value;
                         var col = new Column(name ?? "", t);
                         if (se.Expression is ColumnReferenceExpression cr2) { var found = FindCol(cr2, scope); if (found != null) { col.Nullable = found.Nullable; col.Identity = found.Identity; } }
                         items.Add(sql + " AS " + Q(string.IsNullOrEmpty(name) ? "__c" + cols.Count : name));

@@ -216,31 +216,32 @@ Partial Public Class PayrollTests
         Assert.True(CInt(rows.Rows(0)(0)) > 0)
     End Sub
 
-    ' The workshops the social-security list is made for.
+    ' "اطلاعات بیمه": a workshop of the social-security list, saved with its insurer (an
+    ' organisation of kind بیمه) picked with F1 in the branch box.
     <Fact>
-    Public Sub InsuranceWorkshopIsSaved()
-        SignIn()
+    Public Sub InsuranceWorkshopIsSavedWithItsPickedInsurer()
+        Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim insurer As String = "تامین اجتماعی " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim number As String = CStr(New Random().Next(1000000, 9999999))
-        Dim f As New A_Frm_Etelaate_Bime
-        f.Show()
-        Application.DoEvents()
-        Field(Of Control)(f, "TextboxX_chekadAll9").Text = ""
-        Field(Of Control)(f, "TextboxX_chekadAll24").Text = number
-        Field(Of Control)(f, "TextboxX_chekadAll1").Text = "کارگاه دهیاری"
-        Field(Of Control)(f, "TextboxX_chekadAll11").Text = "دهیار"
-        Field(Of Control)(f, "TextboxX_chekadAll6").Text = "شعبه ۱"
-        Field(Of Control)(f, "TextboxX_chekadAll12").Text = "میدان اصلی"
-        f.code_sazeman = 3
-        Dim t As Timer = AnswerYes()
-        Try
-            Run(f, "sabt_kargah")
-        Finally
-            t.Stop()
-            f.Close()
-        End Try
-        Dim rows As DataTable = Query("select name_kargah,code_sazeman from p_kargah where shomare_kargah=@p0 and code_dy=@p1", number, Scope)
+        Payroll(OrganisationWithBranch(branch, insurer, "بیمه"),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتبیمهToolStripMenuItem")),
+                Window(Of A_Frm_Etelaate_Bime)(Sub(f)
+                                                   Field(Of Control)(f, "TextboxX_chekadAll24").Text = number
+                                                   Field(Of Control)(f, "TextboxX_chekadAll1").Text = "کارگاه دهیاری"
+                                                   Field(Of Control)(f, "TextboxX_chekadAll11").Text = "دهیار"
+                                                   Field(Of Control)(f, "TextboxX_chekadAll12").Text = "میدان اصلی"
+                                                   Field(Of Control)(f, "TextboxX_chekadAll6").Focus()
+                                                   Invoke(f, "TextboxX_fensaroAll6_KeyDown", Field(Of Control)(f, "TextboxX_chekadAll6"), New KeyEventArgs(Keys.F1))
+                                               End Sub),
+                Window(Of F1_Frm_Sazeman)(Sub(picker) Pick(picker, branch)),
+                Window(Of A_Frm_Etelaate_Bime)(Sub(f)
+                                                   Click(f, "saveToolStripButton1")
+                                                   f.Close()
+                                               End Sub))
+        Dim rows As DataTable = Query("select k.name_kargah,s.name_sazeman from p_kargah k join p_sazeman s on s.code_sazeman=k.code_sazeman and s.code_dy=k.code_dy where k.shomare_kargah=@p0 and k.code_dy=@p1", number, Scope)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal("کارگاه دهیاری", rows.Rows(0)("name_kargah").ToString().Trim())
+        Assert.Equal(insurer, rows.Rows(0)("name_sazeman").ToString().Trim())
     End Sub
 
     ' The bank accounts salaries are paid from, which the payment vouchers and bank files name.

@@ -51,6 +51,37 @@ Partial Public Class PayrollTests
         Return stages.ToArray()
     End Function
 
+    ' "سازمانهای مرتبط": an organisation of a kind (بانک, بیمه, دارایی, هیچکدام) under a branch
+    ' of its own, the branch booked to the wages account picked with F1, its branch picked with F1.
+    Private Shared Function OrganisationWithBranch(ByVal branch As String, ByVal name As String, ByVal kind As String) As Stage()
+        Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سازمانهایمرتبطToolStripMenuItem1")),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Tab(f, "TabControl1", "TabItem2")
+                                             Click(f, "NewToolStripButton")
+                                             Field(Of Control)(f, "TextboxX_fensaroAll2").Text = branch
+                                             Field(Of Control)(f, "TextboxX3").Focus()
+                                             Invoke(f, "TextboxX_chekadAll3_KeyDown", Field(Of Control)(f, "TextboxX3"), New KeyEventArgs(Keys.F1))
+                                         End Sub),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) Pick(picker, "701001")),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Click(f, "SaveToolStripButton")
+                                             Tab(f, "TabControl1", "TabItem1")
+                                             Click(f, "NewToolStripButton")
+                                             Field(Of Control)(f, "TextboxX_chekadAll8").Text = name
+                                             Field(Of ComboBox)(f, "ComboBox1").SelectedItem = kind
+                                             Invoke(f, "Textbox3_KeyDown", Field(Of Control)(f, "TextBox3"), New KeyEventArgs(Keys.F1))
+                                         End Sub),
+                Window(Of F1_Frm_ShobeA)(Sub(picker)
+                                             Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
+                                             ClickRow(grid, 2, branch)
+                                             Invoke(picker, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(2, grid.CurrentRow.Index))
+                                         End Sub),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Click(f, "SaveToolStripButton")
+                                             f.Close()
+                                         End Sub)}
+    End Function
+
     ' Double-clicks the row whose first cell holds text in the grid the window shows.
     Private Shared Sub Pick(ByVal f As Form, ByVal text As String)
         Application.RaiseIdle(EventArgs.Empty)

@@ -98,32 +98,7 @@ Partial Public Class PayrollTests
         Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim organisation As String = "سازمان " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim name As String = "بیمه سهم کارفرما " & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سازمانهایمرتبطToolStripMenuItem1")),
-                Window(Of B_Frm_sazeman)(Sub(f)
-                                             Tab(f, "TabControl1", "TabItem2")
-                                             Click(f, "NewToolStripButton")
-                                             Field(Of Control)(f, "TextboxX_fensaroAll2").Text = branch
-                                             Field(Of Control)(f, "TextboxX3").Focus()
-                                             Invoke(f, "TextboxX_chekadAll3_KeyDown", Field(Of Control)(f, "TextboxX3"), New KeyEventArgs(Keys.F1))
-                                         End Sub),
-                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) Pick(picker, "701001")),
-                Window(Of B_Frm_sazeman)(Sub(f)
-                                             Click(f, "SaveToolStripButton")
-                                             Tab(f, "TabControl1", "TabItem1")
-                                             Click(f, "NewToolStripButton")
-                                             Field(Of Control)(f, "TextboxX_chekadAll8").Text = organisation
-                                             Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = 3
-                                             Invoke(f, "Textbox3_KeyDown", Field(Of Control)(f, "TextBox3"), New KeyEventArgs(Keys.F1))
-                                         End Sub),
-                Window(Of F1_Frm_ShobeA)(Sub(picker)
-                                             Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
-                                             ClickRow(grid, 2, branch)
-                                             Invoke(picker, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(2, grid.CurrentRow.Index))
-                                         End Sub),
-                Window(Of B_Frm_sazeman)(Sub(f)
-                                             Click(f, "SaveToolStripButton")
-                                             f.Close()
-                                         End Sub),
+        Payroll(OrganisationWithBranch(branch, organisation, "هیچکدام"),
                 Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیتعهداتکارفرماToolStripMenuItem")),
                 Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f)
                                                                    Tab(f, "TabControl2", "TabItem1")
@@ -148,36 +123,87 @@ Partial Public Class PayrollTests
 
     ' "معرفی ذخیره سنوات": the severance reserve's account picked with F1 from the council's chart
     ' is saved with the account's codes; the window's list shows the item with its account, and
-    ' the item chosen there is renamed with Edit and Save, its account kept.
+    ' the item chosen there is renamed with Edit and Save, its account kept. A second council of
+    ' the company, whose year has the same code and whose chart names the account otherwise, and
+    ' whose employment types have the same codes, changes nothing: the item is listed once and
+    ' each type of the council once, with the account of the council in session.
     <Fact>
     Public Sub SeveranceReserveIsSavedWithThePickedAccount()
+        Dim other As String = "9902"
         Dim name As String = "سنوات " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim renamed As String = name & " اصلاح"
-        Dim listed As String = Nothing
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیذخیرهسنواتToolStripMenuItem")),
-                Window(Of D_Frm_Av_Sanavat)(Sub(f)
-                                                Click(f, "NewToolStripButton")
-                                                Field(Of Control)(f, "TextBox2").Text = name
-                                                Field(Of ComboBox)(f, "ComboBox4").SelectedIndex = 0
-                                                Press(f, "TextBoxX3", Keys.F1)
-                                            End Sub),
-                Window(Of Form_entakhab_hasab_asli)(Sub(picker) Pick(picker, "701001")),
-                Window(Of D_Frm_Av_Sanavat)(Sub(f)
-                                                Click(f, "SaveToolStripButton")
-                                                Tab(f, "TabControl2", "TabItem1")
-                                                Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
-                                                ClickRow(grid, 0, name)
-                                                listed = Trim(grid.CurrentRow.Cells(2).Value & "")
-                                                Click(f, "EditToolStripButton")
-                                                Field(Of Control)(f, "TextBox2").Text = renamed
-                                                Click(f, "SaveToolStripButton")
-                                                f.Close()
-                                            End Sub))
-        Assert.Equal("701001", listed)
+        Dim listed As String() = Nothing
+        Dim types As String() = Nothing
+        Session()
+        Query("insert into p_sal_mali(code,name,shoro,payan,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) select code,name,shoro,payan,sabt,flag,'0','0','0','0',@p0 from p_sal_mali where code_dy=@p1", other, Scope)
+        Query("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) select salmali,7,1,1,N'دستمزد کارکنان','7101','0','0','0','0',@p0 from moein_hasab where code_h='701001' and code_dy=@p1", other, Scope)
+        Try
+            Payroll(EmploymentType("قراردادی " & Guid.NewGuid().ToString("N").Substring(0, 6)),
+                    Window(Of Frm_Main_payroll)(Sub(main)
+                                                    Query("insert into p_estekhdam(code_estekhdam,noe_estekhdam,code_a,code_sh,code_b,code_da,code_dy) select code_estekhdam,N'رسمی','0','0','0','0',@p0 from p_estekhdam where code_dy=@p1", other, Scope)
+                                                    Click(main, "معرفیذخیرهسنواتToolStripMenuItem")
+                                                End Sub),
+                    Window(Of D_Frm_Av_Sanavat)(Sub(f)
+                                                    Click(f, "NewToolStripButton")
+                                                    Field(Of Control)(f, "TextBox2").Text = name
+                                                    Field(Of ComboBox)(f, "ComboBox4").SelectedIndex = 0
+                                                    Press(f, "TextBoxX3", Keys.F1)
+                                                End Sub),
+                    Window(Of Form_entakhab_hasab_asli)(Sub(picker) Pick(picker, "701001")),
+                    Window(Of D_Frm_Av_Sanavat)(Sub(f)
+                                                    ' Saved, the window shows the item's employment types.
+                                                    Click(f, "SaveToolStripButton")
+                                                    Application.RaiseIdle(EventArgs.Empty)
+                                                    types = Field(Of DataGridView)(f, "DataGridView3").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells(0).Value & "") & " " & Trim(r.Cells(2).Value & "")).OrderBy(Function(t) t).ToArray()
+                                                    Tab(f, "TabControl2", "TabItem1")
+                                                    Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+                                                    ClickRow(grid, 0, name)
+                                                    listed = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(0).Value & "") = name).Select(Function(r) Trim(r.Cells(2).Value & "")).ToArray()
+                                                    Click(f, "EditToolStripButton")
+                                                    Field(Of Control)(f, "TextBox2").Text = renamed
+                                                    Click(f, "SaveToolStripButton")
+                                                    f.Close()
+                                                End Sub))
+        Finally
+            For Each table As String In {"p_sal_mali", "moein_hasab", "p_estekhdam"}
+                Query("delete from " & table & " where code_dy=@p0", other)
+            Next
+        End Try
+        Assert.Equal({"701001"}, listed)
+        Assert.Equal(Query("select code_estekhdam from p_estekhdam where code_dy=@p0", Scope).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & " 701001").OrderBy(Function(t) t).ToArray(), types)
         Dim rows As DataTable = Query("select code_g,code_k,code_m,code_t from p_av_moarefi_Sanavat where name_Sanavat in (@p0,@p1)", name, renamed)
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal({7, 1, 1, 0}, {0, 1, 2, 3}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
         Assert.Equal(1, Query("select name_Sanavat from p_av_moarefi_Sanavat where name_Sanavat=@p0", renamed).Rows.Count)
+    End Sub
+
+    ' "معرفی شهرها": a country saved on the first tab and opened there (double click) lists on the
+    ' provinces tab a province saved there, which has no city yet, with its code; choosing the
+    ' province's row reads that code.
+    <Fact>
+    Public Sub ProvinceWithNoCityIsListedWithItsCode()
+        Dim country As String = "کشور " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim province As String = "استان " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim listed As String = Nothing, chosen As String = Nothing
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیشهرهToolStripMenuItem")),
+                Window(Of A_Frm_Shahr)(Sub(f)
+                                           Field(Of Control)(f, "TextboxX_chekadAll3").Text = country
+                                           Field(Of Control)(f, "TextboxX_chekadAll2").Text = CStr(New Random().Next(100000, 999999))
+                                           Click(f, "SaveToolStripButton")
+                                           Dim countries As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+                                           ClickRow(countries, 1, country)
+                                           Invoke(f, "DataGridView2_CellDoubleClick", countries, New DataGridViewCellEventArgs(1, countries.CurrentRow.Index))
+                                           Field(Of Control)(f, "TextboxX_chekadAll5").Text = province
+                                           Click(f, "SaveToolStripButton")
+                                           Dim provinces As DataGridView = Field(Of DataGridView)(f, "DataGridView3")
+                                           ClickRow(provinces, 1, province)
+                                           listed = Trim(provinces.CurrentRow.Cells(0).Value & "")
+                                           chosen = Field(Of Control)(f, "TextboxX_chekadAll4").Text
+                                           f.Close()
+                                       End Sub))
+        Dim code As String = Query("select code_ostan from p_ostan where name_ostan=@p0", province).Rows(0)(0).ToString()
+        Assert.Equal(code, listed)
+        Assert.Equal(code, chosen)
     End Sub
 
     ' "اطلاعات پرسنل", ضمائم: a file chosen in the attachments window of a new person is stored
