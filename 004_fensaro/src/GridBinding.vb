@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Runtime.CompilerServices
 
 ''' <summary>
@@ -5,7 +6,9 @@ Imports System.Runtime.CompilerServices
 ''' the grid's DataSource: Mono's grid takes the column's field only when the data source is set.
 ''' The suite's forms bind their grids that way (DataSource, then each column's DataPropertyName),
 ''' so the programs install this at start: it sets the data source again when a column's
-''' DataPropertyName changes, on every grid of the open forms. On .NET it does nothing.
+''' DataPropertyName changes, on every grid of the open forms, each taken up as its Load begins
+''' (Mono's Application raises FormAdded there), so that Load's and Shown's own code read the
+''' cells they bound. On .NET it does nothing.
 ''' </summary>
 Public Module GridBinding
     Private ReadOnly seen As New ConditionalWeakTable(Of Control, Object)
@@ -13,6 +16,7 @@ Public Module GridBinding
     Public Sub Install()
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         AddHandler Application.Idle, AddressOf HookOpenForms
+        GetType(Application).GetEvent("FormAdded", BindingFlags.Static Or BindingFlags.NonPublic).GetAddMethod(True).Invoke(Nothing, {New EventHandler(AddressOf HookOpenForms)})
     End Sub
 
     Private Sub HookOpenForms(ByVal sender As Object, ByVal e As EventArgs)
@@ -25,7 +29,8 @@ Public Module GridBinding
         Next
     End Sub
 
-    ' The grids a form built before it was first shown were bound in its Load or Shown already.
+    ' A grid bound before its form loads (by its designer, or by code that fills the form before
+    ' it is shown) is bound again once.
     Private Sub Hook(ByVal c As Control)
         Dim g As DataGridView = TryCast(c, DataGridView)
         If g IsNot Nothing Then

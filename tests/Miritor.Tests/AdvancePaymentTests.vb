@@ -1,0 +1,75 @@
+Imports Miritor
+
+Partial Public Class PayrollTests
+    ' "سند پرداخت علی الحساب": the paid person's advance account picked ("اطلاعات پرسنل", حساب, F1
+    ' on its علی الحساب box), then a Shahrivar list of their employment type: the person added in
+    ' "انتخاب پرسنل" with 5,000,000 typed as their amount, paid in cash from an account picked with
+    ' F1 and issued as a new voucher (ثبت). Opened again from the menu and reached by its code, the
+    ' staff window shows the person's saved line and the total, and, the voucher being issued, its
+    ' buttons and the amount column are locked.
+    <Fact>
+    Public Sub SavedAdvancePaymentShowsItsLinesWhenOpenedAgain()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim code As String = "", voucher As String = ""
+        Dim lines As String() = {}, total As String = "", open As String = "", amountLocked As Boolean
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f)
+                                                      Field(Of Control)(f, "TextBox1").Text = paid.Code
+                                                      Click(f, "ButtonX13")
+                                                  End Sub),
+                Window(Of C_Frm_Ep_hesab)(Sub(f) Press(f, "t5", Keys.F1)),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) PickAccount(picker, "301001")),
+                Window(Of C_Frm_Ep_hesab)(Sub(f)
+                                              Click(f, "SaveToolStripButton")
+                                              f.Close()
+                                          End Sub),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f) f.Close()),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of Control)(f, "t4").Text = CStr(paid.Type)
+                                                           Field(Of Control)(f, "t6").Text = CStr(Year)
+                                                           Field(Of ComboBox)(f, "c1").SelectedIndex = 5
+                                                           Click(f, "ButtonX6")
+                                                       End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab_Per)(Sub(f)
+                                                               ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 0, paid.Code)
+                                                               Click(f, "ButtonX2")
+                                                               TypeInto(Field(Of DataGridView)(f, "DataGridView2"), paid.Code, 3, "5000000")
+                                                               f.Close()
+                                                           End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of ComboBox)(f, "c2").SelectedIndex = 1
+                                                           Field(Of Control)(f, "t9").Focus()
+                                                           Invoke(f, "Fields_KeyDown", Field(Of Control)(f, "t9"), New KeyEventArgs(Keys.F1))
+                                                       End Sub),
+                Window(Of Form_entakhab_hasab_asli)(Sub(picker) Pick(picker, "701001")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f) Click(f, "ToolStripButton10")),
+                Window(Of M_Frm_As_Asnad_Riz_Sabt)(Sub(f)
+                                                       Click(f, "ToolStripButton15")
+                                                       f.Close()
+                                                   End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           code = Field(Of Control)(f, "t1").Text
+                                                           voucher = Field(Of Control)(f, "t3").Text
+                                                           f.Close()
+                                                       End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of Control)(f, "t1").Text = code
+                                                           Click(f, "ButtonX6")
+                                                       End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab_Per)(Sub(f)
+                                                               lines = Field(Of DataGridView)(f, "DataGridView2").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells(0).Value & "") & " " & Val(r.Cells(3).Value & "")).ToArray()
+                                                               total = Field(Of Control)(f, "t7").Text
+                                                               open = String.Join(",", {"ButtonX1", "ButtonX2", "ButtonX3", "ButtonX4", "ButtonX5"}.Where(Function(b) Field(Of Control)(f, b).Enabled))
+                                                               amountLocked = Field(Of DataGridView)(f, "DataGridView2").Columns(3).ReadOnly
+                                                               f.Close()
+                                                           End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f) f.Close()))
+        Assert.True(Val(voucher) > 0, "no voucher was issued; messages: " & String.Join(" / ", Shown))
+        Assert.Equal({paid.Code & " 5000000"}, lines)
+        Assert.Equal("5,000,000", total)
+        Assert.Equal("", open)
+        Assert.True(amountLocked)
+    End Sub
+End Class
