@@ -123,9 +123,15 @@ Public Class VillageBudgetTests
                         Typing(g, "3000000")
                     End Sub)
                 seen.AddRange(ClickThrough(w.Item("Mosavabekolli"), Sub(f) Press(f, "ButtonSabt"), Sub(s) Press(s, "NewToolStripButton")))
-                Dim lines = Query("select code_g,code_k,code_m,code_t,mab_bad,mab_bas,code_h from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' order by r", args:={"@y", y})
-                Dim got = String.Join(";", lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray.Select(Function(v) CDec(v).ToString("0")))))
-                Assert.True(got = "6/1/1/1/3000000/0/601001001001;6/5/1/1/0/3000000/605001001", got & " / " & String.Join(" / ", seen))
+                Dim lines = Query("select code_g,code_k,code_m,code_t,mab_bad,mab_bas,code_h,code_t2 from sanad2 where salmali=@y and" & Unit & " and noe_atf=N'ثبت بودجه مصوب' order by r", args:={"@y", y})
+                Dim got = String.Join(";", lines.Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray.Take(6).Select(Function(v) CDec(v).ToString("0")))))
+                Assert.True(got = "6/1/1/1/3000000/0;6/5/1/1/0/3000000", got & " / " & String.Join(" / ", seen))
+                ' Each line's code_h is its own account's code, in the digits the company's settings give.
+                Using chart As New Form_tarif_hasab()
+                    For Each r As DataRow In lines.Rows
+                        Assert.Equal(chart.code_hasab(r(0), r(1), r(2), r(3), r(7)), Trim(r(6) & ""))
+                    Next
+                End Using
                 Clear(y)
             End Using
         Finally
