@@ -65,15 +65,16 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     End Function
 
     ''' <summary>
-    ''' Tab 0: one line per cheque in DataGridView1 (see the designer's columns: cheque, holder
-    ''' accounts, the receipt, cash/deposit, collection/return and hand-back stages, then the codes).
+    ''' Tab 0: one line per cheque in DataGridView1 (see the designer's columns: status, kind, amount,
+    ''' number and due date, holder accounts, the receipt, cash/deposit, collection/return and
+    ''' hand-back stages, then the codes).
     ''' </summary>
     Public Sub dg_show1()
         Dim dt As DataTable = RegisterRows()
         For i As Integer = 0 To dt.Rows.Count - 1
             If dt.Columns.Contains("r") Then dt.Rows(i)("r") = i + 1
         Next
-        Dim names As New List(Of String)({"id", "r", "noe_chek", "mablag_chek", "sh_chek", "date_chek", "date_chek_asli", "sh_jari", "name_bank_shobe", "name_h_bank", "name_h_daramad", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
+        Dim names As New List(Of String)({"id", "r", "vaziat_farsi", "noe_chekA", "mablag_chek", "sh_chek", "date_chek", "sh_jari", "name_bank_shobe", "name_h_bank", "name_h_daramad", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
         names.AddRange(Tail())
         names.AddRange({"sanad", "r", "namedaramad"})
         Bind(DataGridView1, dt, names)
@@ -97,7 +98,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     ''' <summary>
     ''' "فیلتر - F3": the filter dialog, whose Show (nomayesh) lists the register under its conditions,
     ''' as Form_Kh_Vosol1's F3 opens Form_Kh_Vosol_Filter; the window is kept, so print reads its
-    ''' conditions until "حذف فیلتر" clears them.
+    ''' conditions until "حذف فیلتر" clears them or the register closes (the menu disposes both).
     ''' </summary>
     Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton4.Click
         Form_Kh_Daftar_As_Daryaftani_Filter.ShowDialog()

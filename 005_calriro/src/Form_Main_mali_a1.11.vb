@@ -51,6 +51,7 @@ Partial Public Class Form_Main_mali_a1
         End If
         Form_Kh_Daftar_As_Daryaftani.ShowDialog()
         Form_Kh_Daftar_As_Daryaftani.Dispose()
+        Form_Kh_Daftar_As_Daryaftani_Filter.Dispose()
 
     End Sub
     Private Sub ButtonItem28_Click(sender As Object, e As EventArgs) Handles ButtonItem28.Click

@@ -751,7 +751,7 @@ Public Class TreasuryTests
                 seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
                     Sub(f)
                         Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
-                        Dim shown = Sub() listed.Add(String.Join("|", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Trim(r.Cells(4).Value & "") & ":" & Val(r.Cells(3).Value & ""))))
+                        Dim shown = Sub() listed.Add(String.Join("|", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Trim(r.Cells(5).Value & "") & ":" & Val(r.Cells(4).Value & ""))))
                         shown()
                         Key(f, Keys.F3)
                         shown()
@@ -784,7 +784,7 @@ Public Class TreasuryTests
                 seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
                     Sub(f)
                         Key(f, Keys.F3)
-                        listed = String.Join("|", Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(4)).OrderBy(Function(n) n))
+                        listed = String.Join("|", Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Select(Function(r) r(5)).OrderBy(Function(n) n))
                         Key(f, Keys.F6)
                     End Sub,
                     Sub(flt)
@@ -793,11 +793,7 @@ Public Class TreasuryTests
                         Press(flt, "ToolStripButton1")
                     End Sub,
                     party, party,
-                    Sub(g)
-                        Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
-                        Dim data = viewer.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).First(Function(t) t IsNot Nothing AndAlso t.Columns.Contains("sh_chek"))
-                        printed = String.Join("|", data.Rows.Cast(Of DataRow).Select(Function(r) r("sh_chek").ToString().Trim()).OrderBy(Function(n) n))
-                    End Sub))
+                    Sub(g) printed = PrintedCheques(g)))
                 Assert.True(listed = "123456|123457", listed & " / " & String.Join(" / ", seen))
                 Assert.Equal(listed, printed)
             End Using
@@ -805,6 +801,54 @@ Public Class TreasuryTests
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
+
+    ' The register (دفتر اسناد دریافتنی) closed after a party filter (F3) and opened again has no filter:
+    ' its print (F6) holds the three cheques that its list shows once "حذف فیلتر" lists them, not the
+    ' last filter's two. Its first tab shows status, kind, amount, number and due date, each under
+    ' its own heading.
+    <Fact>
+    Public Sub ReceivedChequesRegisterReopenedPrintsWhatItLists()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim seen = ReceivedCheque(w, y, parties:={1, 2})
+                Dim filtered As Integer = -1, printed As String = Nothing, listed As List(Of String()) = Nothing
+                Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = "1")
+                seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
+                    Sub(f)
+                        Key(f, Keys.F3)
+                        filtered = Rows(Ctl(Of DataGridView)(f, "DataGridView1")).Count
+                    End Sub,
+                    Sub(flt)
+                        Key(Ctl(Of Control)(flt, "t13"), Keys.F1)
+                        Key(Ctl(Of Control)(flt, "t15"), Keys.F1)
+                        Press(flt, "ToolStripButton1")
+                    End Sub,
+                    party, party))
+                seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
+                    Sub(f)
+                        Key(f, Keys.F6)
+                        Press(f, "ToolStripButton1")
+                        listed = Rows(Ctl(Of DataGridView)(f, "DataGridView1")).OrderBy(Function(r) r(5)).ToList()
+                    End Sub,
+                    Sub(g) printed = PrintedCheques(g)))
+                Assert.True(filtered = 2, String.Join(" / ", seen))
+                Assert.Equal("123456|123457|123458", String.Join("|", listed.Select(Function(r) r(5))))
+                Assert.Equal("123456|123457|123458", printed)
+                Assert.Equal({"نزد صندوق", "چک عادی", "400000", "123456", (ThisShamsiYear + 1) & "/01/15"}, listed(0).Skip(2).Take(5).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
+    ' The cheque numbers the register's print (Form_gozaresh's viewer) holds, in order.
+    Private Function PrintedCheques(g As Form) As String
+        Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
+        Dim data = viewer.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).First(Function(t) t IsNot Nothing AndAlso t.Columns.Contains("sh_chek"))
+        Return String.Join("|", data.Rows.Cast(Of DataRow).Select(Function(r) r("sh_chek").ToString().Trim()).OrderBy(Function(n) n))
+    End Function
 
     ' The register's filter: a cheque-number range, then Show.
     Private Sub ChequeNumbers(filter As Form, first As String, last As String)
