@@ -65,6 +65,33 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         DgShowKoli()
     End Sub
 
+    ''' <summary>
+    ''' Starts the next document (New, F2 and Shown call it), as Reset does on Form_Kh_AsnadVosola:
+    ''' the number box is emptied, so the first ticked cheque makes a header numbered one past the
+    ''' highest; the list, totals and name boxes are empty and the date is date_roze.
+    ''' </summary>
+    Private Sub Reset()
+        DataGridView1.DataSource = Nothing
+        t1.Clear()
+        t2.Clear()
+        TextBoxX1.Clear()
+        TextBoxX2.Text = date_roze
+        TextBoxX1.Enabled = True
+        TextBoxX2.Enabled = True
+        t4.Clear()
+        t3.Clear()
+        ListBox5.Text = ""
+        ListBox1.Text = ""
+        ListBox2.Text = ""
+        ListBox3.Text = ""
+        ListBox4.Text = ""
+        tt1.Text = salmali & "/01/01"
+        tt2.Text = salmali & "/12/29"
+        TextBoxX2.Focus()
+        CheckBox2.Enabled = True
+        CheckBox2.Checked = False
+    End Sub
+
     Protected Sub AddKhKeys(ByVal cmd As SqlCommand)
         cmd.Parameters.AddWithValue("@code_s", Val(t4.Text))
         cmd.Parameters.AddWithValue("@salmali", CStr(set_data.id_salmali))

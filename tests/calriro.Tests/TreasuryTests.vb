@@ -323,6 +323,41 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' Two "اسناد سررسید نشده" registers in a row, the menu keeping its window: the first ticks 123456
+    ' and makes document 1; opened again, the window starts the next document, so 123457 ticked there
+    ' makes document 2, which holds it alone.
+    <Fact>
+    Public Sub SecondNotYetDueRegisterIsTheNextDocument()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft1kh where salmali=@y and code_dy='0'", args:={"@y", y})
+                Dim seen = ReceivedCheque(w, y, parties:={1})
+                For Each c In {({"چکهای اجاره", "123456"}), ({"چکهای عوارض", "123457"})}
+                    seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem4"),
+                        Sub(f)
+                            TypeIn(f, "t3", c(0))
+                            Press(f, "ButtonX1")
+                            Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                            g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(4).Value & "") = c(1)).Cells(0)
+                            g.BeginEdit(False)
+                            CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                            g.NotifyCurrentCellDirty(True)
+                            g.EndEdit()
+                            Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                            Press(f, "SaveToolStripButton")
+                        End Sub,
+                        Sub(v) Press(v, "NewToolStripButton")))
+                Next
+                Dim docs = Query("select h.code_d, h.sharh, d.sh_chek from daryaft1kh h join daryaft2 d on d.IdKh=h.code_d and d.salmali=h.salmali and d.code_dy=h.code_dy where h.Noe=0 and h.salmali=@y and h.code_dy='0' order by h.code_d, d.sh_chek", args:={"@y", y})
+                Assert.Equal({"1:چکهای اجاره:123456", "2:چکهای عوارض:123457"}, docs.Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray.Select(Function(v) v.ToString().Trim()))).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' Cashing a due cheque whose income share is booked: the document's bank (t4) is 111002001, but
     ' F1 in the ticked cheque's bank column opens its bank lines (Form_entakhab_hasab_bank), where F1
     ' picks 111002002; the cheque is then at that bank and the voucher debits it with the share.
