@@ -235,6 +235,7 @@ Partial Public Class Form_salmali
 
                 End Try
             End If
+            AddLegalSlots(Trim(TextBoxX1.Text))
             Dim sqlCmd As New SqlCommand
 
             sqlCmd.Connection = ClsFunction.setcon
@@ -502,6 +503,18 @@ Partial Public Class Form_salmali
         End Try
         Return dt
     End Function
+
+    ''' <summary>
+    ''' The year's legal-action pair of slots (r 13 and 14), beside the returned-cheques pair (r 7 and
+    ''' 8), which the accounting's returned-cheques voucher reads by name. Every year the window makes
+    ''' gets them, in the group of the year's cheque slots (8 for a village, 9 otherwise).
+    ''' </summary>
+    Private Sub AddLegalSlots(ByVal salmali As Object)
+        Dim g As Integer = If(set_narmafzar.NoeMali = 3, 8, 9)
+        For Each h As String() In {New String() {"13", "15", "اسناد حقوقی"}, New String() {"14", "16", "طرف اسناد حقوقی"}}
+            RunCommand("insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@p0,@p1,@p2,@p3,@p4,@p5,4,0,@p6,@p7,@p8,@p9,@p10)", salmali, CInt(h(0)), g & h(1) & "004", h(2), g, CInt(h(1)), code_a, code_sh, code_b, code_da, code_dy)
+        Next
+    End Sub
 
     Private Sub RunCommand(ByVal sql As String, ByVal ParamArray values() As Object)
         Dim cmd As New SqlCommand(sql, ClsFunction.setcon)

@@ -30,9 +30,10 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             t6.Enabled = True
             c1.Enabled = True
         End If
-        ' Navigation is locked by the amount only while t3 is zero. Once t3 holds a voucher, t3's
-        ' handler owns these controls.
-        If Val(t3.Text) = 0 Then
+        ' Navigation is locked by the amount only while t3 is zero and the list is unsaved. Once t3
+        ' holds a voucher, or the list is saved without one (sabtsanad), t3's handler owns these
+        ' controls.
+        If Val(t3.Text) = 0 And Not sabtsanad Then
             If Val(Replace(t8.Text, ",", "")) > 0 Then
                 t1.Enabled = False
                 ToolStripButton15.Enabled = False

@@ -1,18 +1,11 @@
 Imports Miritor
 
 Partial Public Class PayrollTests
-    ' "سند پرداخت علی الحساب": the paid person's advance account picked ("اطلاعات پرسنل", حساب, F1
-    ' on its علی الحساب box), then a Shahrivar list of their employment type: the person added in
-    ' "انتخاب پرسنل" with 5,000,000 typed as their amount, paid in cash from an account picked with
-    ' F1 and issued as a new voucher (ثبت). Opened again from the menu and reached by its code, the
-    ' staff window shows the person's saved line and the total, and, the voucher being issued, its
-    ' buttons and the amount column are locked.
-    <Fact>
-    Public Sub SavedAdvancePaymentShowsItsLinesWhenOpenedAgain()
-        Dim paid As PaidStaff = PaidPerson()
-        Dim code As String = "", voucher As String = ""
-        Dim lines As String() = {}, total As String = "", open As String = "", amountLocked As Boolean
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
+    ' The paid person's advance account picked ("اطلاعات پرسنل", حساب, F1 on its علی الحساب box):
+    ' the advance payment lists only people who have one. Picked once for the person.
+    Private Shared Function AdvanceAccount(ByVal paid As PaidStaff) As Stage()
+        If Query("select code_p from p_ep_hasab where code_p=@p0 and code_dy=@p1 and code_galalhasabh>'0'", paid.Code, Scope).Rows.Count > 0 Then Return {}
+        Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتپرسنلToolStripMenuItem")),
                 Window(Of C_Frm_Etlate_persnel12)(Sub(f)
                                                       Field(Of Control)(f, "TextBox1").Text = paid.Code
                                                       Click(f, "ButtonX13")
@@ -23,7 +16,20 @@ Partial Public Class PayrollTests
                                               Click(f, "SaveToolStripButton")
                                               f.Close()
                                           End Sub),
-                Window(Of C_Frm_Etlate_persnel12)(Sub(f) f.Close()),
+                Window(Of C_Frm_Etlate_persnel12)(Sub(f) f.Close())}
+    End Function
+
+    ' "سند پرداخت علی الحساب": the paid person's advance account picked, then a Shahrivar list of
+    ' their employment type: the person added in "انتخاب پرسنل" with 5,000,000 typed as their amount, paid in cash from an account picked with
+    ' F1 and issued as a new voucher (ثبت). Opened again from the menu and reached by its code, the
+    ' staff window shows the person's saved line and the total, and, the voucher being issued, its
+    ' buttons and the amount column are locked.
+    <Fact>
+    Public Sub SavedAdvancePaymentShowsItsLinesWhenOpenedAgain()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim code As String = "", voucher As String = ""
+        Dim lines As String() = {}, total As String = "", open As String = "", amountLocked As Boolean
+        Payroll(AdvanceAccount(paid),
                 Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
                 Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
                                                            Field(Of Control)(f, "t4").Text = CStr(paid.Type)
@@ -71,5 +77,46 @@ Partial Public Class PayrollTests
         Assert.Equal("5,000,000", total)
         Assert.Equal("", open)
         Assert.True(amountLocked)
+    End Sub
+
+    ' A Mehr list of the paid person saved without a voucher ("عدم ثبت سند"), opened again from the
+    ' menu by its code and its staff window looked at (which fills the total): Escape closes it.
+    <Fact>
+    Public Sub AdvancePaymentWithoutVoucherClosesWhenOpenedAgain()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim code As String = "", total As String = ""
+        Payroll(AdvanceAccount(paid),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of Control)(f, "t4").Text = CStr(paid.Type)
+                                                           Field(Of Control)(f, "t6").Text = CStr(Year)
+                                                           Field(Of ComboBox)(f, "c1").SelectedIndex = 6
+                                                           Click(f, "ButtonX6")
+                                                       End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab_Per)(Sub(f)
+                                                               ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 0, paid.Code)
+                                                               Click(f, "ButtonX2")
+                                                               TypeInto(Field(Of DataGridView)(f, "DataGridView2"), paid.Code, 3, "2000000")
+                                                               f.Close()
+                                                           End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of CheckBox)(f, "CheckBx3").Checked = True
+                                                           Click(f, "ToolStripButton10")
+                                                           code = Field(Of Control)(f, "t1").Text
+                                                           f.Close()
+                                                       End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of Control)(f, "t1").Text = code
+                                                           Click(f, "ButtonX6")
+                                                       End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab_Per)(Sub(f)
+                                                               total = Field(Of Control)(f, "t7").Text
+                                                               f.Close()
+                                                           End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f) Invoke(f, "M_Frm_As_Pardakht_alalhasab_KeyDown", f, New KeyEventArgs(Keys.Escape))),
+                Window(Of Frm_Main_payroll)(Sub(main) Assert.DoesNotContain(Application.OpenForms.OfType(Of M_Frm_As_Pardakht_alalhasab)(), Function(x) x.Visible)))
+        Assert.Equal("2,000,000", total)
+        Assert.DoesNotContain("اطلاعات فوق ثبت نشده است", Shown)
     End Sub
 End Class
