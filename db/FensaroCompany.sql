@@ -6933,15 +6933,18 @@ FROM dbo.[p_av_moarefi_mazaya] AS b
 GO
 
 -- A leave type with the work-time item property it stands on (p_av_karkard_khososiat: its kind, the
--- leave's mabna, and its start) and its employment type's name. D_Frm_Av_Morakhasi writes leave types
--- without a council's codes, so they match those rows of any council.
+-- leave's mabna, and its start) and its employment type's name, one row for each council that has the
+-- type (p_estekhdam, numbered per council) with that council's codes and values: D_Frm_Av_Morakhasi
+-- writes leave types without a council's codes, and lists them for the council in session.
 CREATE VIEW [dbo].[p_av_moarefi_morakhasi_show] AS
-SELECT b.*,
-       (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [mabna],
-       (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [mahe_ejra_karkard],
-       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [noe_estekhdam],
-       (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = ISNULL(b.[code_a], x.[code_a]) AND x.[code_sh] = ISNULL(b.[code_sh], x.[code_sh]) AND x.[code_b] = ISNULL(b.[code_b], x.[code_b]) AND x.[code_da] = ISNULL(b.[code_da], x.[code_da]) AND x.[code_dy] = ISNULL(b.[code_dy], x.[code_dy])) AS [sale_ejra_karkard]
+SELECT b.code_morakhasi, b.name_karkard, b.code_makhfi_karkard, b.code_estekhdam, b.noe_morakhasi, b.megyas, b.Sabt, b.flag,
+       e.code_a, e.code_sh, e.code_b, e.code_da, e.code_dy, e.noe_estekhdam,
+       (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [mabna],
+       (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [mahe_ejra_karkard],
+       (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [sale_ejra_karkard]
 FROM dbo.[p_av_moarefi_morakhasi] AS b
+     INNER JOIN dbo.p_estekhdam AS e ON CAST(e.code_estekhdam AS nvarchar(50)) = b.code_estekhdam
+       AND e.code_a = ISNULL(b.code_a, e.code_a) AND e.code_sh = ISNULL(b.code_sh, e.code_sh) AND e.code_b = ISNULL(b.code_b, e.code_b) AND e.code_da = ISNULL(b.code_da, e.code_da) AND e.code_dy = ISNULL(b.code_dy, e.code_dy)
 GO
 
 -- The severance reserve items with their account, one row per fiscal year (salmali) of each council

@@ -67,6 +67,29 @@ Partial Public Class D_Frm_Av_Morakhasi
         End If
     End Sub
 
+    ''' <summary>
+    ''' p_av_moarefi_morakhasi_show gives a leave type (written without a council's codes) once for each
+    ''' council that has its employment type, with that council's values: readers take, through
+    ''' InCouncil, the council in session.
+    ''' </summary>
+    Friend Const InCouncil As String = " code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+
+    Friend Shared Function CouncilRows(ByVal sql As String) As DataTable
+        Dim cmd As New SqlClient.SqlCommand(sql, ClsFunction.setcon())
+        cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
+        cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+        cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
+        cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
+        cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+        Dim rows As New DataTable
+        Try
+            Dim da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(rows)
+        Catch ex As Exception
+        End Try
+        Return rows
+    End Function
+
     Private Sub dg_show_morakhasi()
         Dim tbl_jam_bime As New DataTable
         Try
@@ -77,9 +100,9 @@ Partial Public Class D_Frm_Av_Morakhasi
             Exit Sub
         End Try
 
-        ' s1 sits between the view name and ORDER BY, so it must be empty or a complete WHERE
-        ' clause.
-        tbl_jam_bime = objDbfunctions.FunQry("SELECT name_karkard, noe_estekhdam, noe_morakhasi, mabna, megyas, code_estekhdam, code_makhfi_karkard, code_morakhasi from p_av_moarefi_morakhasi_show " & s1 & " ORDER BY code_morakhasi ", ClsFunction.DataType.DataTable)
+        ' The council in session's rows; s1 sits between them and ORDER BY, so it must be empty or
+        ' begin with "and".
+        tbl_jam_bime = CouncilRows("SELECT name_karkard, noe_estekhdam, noe_morakhasi, mabna, megyas, code_estekhdam, code_makhfi_karkard, code_morakhasi from p_av_moarefi_morakhasi_show where " & InCouncil & s1 & " ORDER BY code_morakhasi ")
         Me.DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = tbl_jam_bime
         Me.DataGridView1.Columns(0).DataPropertyName = "name_karkard"

@@ -55,7 +55,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
 
             'بدست آوردن تاریخ اجرای کارکرد مرخصی
-            dt1 = objDbfunctions.FunQry("select sale_ejra_karkard,mahe_ejra_karkard from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt1 = CouncilRows("select sale_ejra_karkard,mahe_ejra_karkard from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(TextboxX_chekadAll1.Text) & "' and " & InCouncil)
             If dt1.Rows.Count > 0 Then
                 ' The same year-then-month rule as the system start check, against the leave
                 ' type's own work-calendar start date. With no row, this check is skipped.

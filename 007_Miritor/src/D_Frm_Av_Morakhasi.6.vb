@@ -132,12 +132,12 @@ Partial Public Class D_Frm_Av_Morakhasi
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         ' While a leave is loaded and TextBoxX1 is enabled, the list is not refiltered. s1 holds
-        ' the WHERE clause and must be set before dg_show_morakhasi runs.
+        ' the list's condition and must be set before dg_show_morakhasi runs.
         If TextboxX_chekadAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
         If Trim(ComboBox3.Text) <> "" Then
             ' Doubling quotes keeps the typed text inside the N'...' literal. The N prefix keeps
             ' Persian text as Unicode.
-            s1 = " where noe_morakhasi like N'%" + Replace(Trim(ComboBox3.Text), "'", "''") + "%' "
+            s1 = " and noe_morakhasi like N'%" + Replace(Trim(ComboBox3.Text), "'", "''") + "%' "
         Else
             s1 = ""
         End If
@@ -153,7 +153,7 @@ Partial Public Class D_Frm_Av_Morakhasi
     Private Sub Textbox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.TextChanged
         If TextboxX_chekadAll1.Text <> "" And TextBoxX1.Enabled = True Then Exit Sub
         If Trim(TextBox3.Text) <> "" Then
-            s1 = " where  " & ClsFunction.toPersianSQL(" name_karkard like N'%" + Replace(Trim(TextBox3.Text), "'", "''") + "%' ")
+            s1 = " and  " & ClsFunction.toPersianSQL(" name_karkard like N'%" + Replace(Trim(TextBox3.Text), "'", "''") + "%' ")
         Else
             s1 = ""
         End If

@@ -96,7 +96,7 @@ Public Class F1_Frm_morakhasiha
     'نمایش
     Private Sub Form_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If frm_name = "morakhasi_khososiat" Then
-            dt = objDbfunctions.FunQry("select mabna from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(D_Frm_Av_Morakhasi.TextboxX_chekadAll1.Text) & "' ", ClsFunction.DataType.DataTable)
+            dt = D_Frm_Av_Morakhasi.CouncilRows("select mabna from p_av_moarefi_morakhasi_show where code_morakhasi='" & Val(D_Frm_Av_Morakhasi.TextboxX_chekadAll1.Text) & "' and " & D_Frm_Av_Morakhasi.InCouncil)
             If dt.Rows.Count > 0 Then mabna = Trim(dt.Rows(0).Item(0).ToString)
             code_estekhdam = D_Frm_Av_Morakhasi.code_estekhdam
         ElseIf frm_name = "mojavez_morakhasi" Or frm_name = "mojavez_morakhasi_f1" Then

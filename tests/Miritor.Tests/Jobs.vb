@@ -82,6 +82,15 @@ Partial Public Class PayrollTests
                                          End Sub)}
     End Function
 
+    ' The company's second council, other: its years, numbered as the council's (p_sal_mali), and its
+    ' employment types, named رسمی, with the codes of the council's and of the one it makes next.
+    Private Shared Sub SecondCouncil(ByVal other As String)
+        Session()
+        Query("insert into p_sal_mali(code,name,shoro,payan,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) select code,name,shoro,payan,sabt,flag,'0','0','0','0',@p0 from p_sal_mali where code_dy=@p1", other, Scope)
+        Query("insert into p_estekhdam(code_estekhdam,noe_estekhdam,code_a,code_sh,code_b,code_da,code_dy) select code_estekhdam,N'رسمی','0','0','0','0',@p0 from p_estekhdam where code_dy=@p1", other, Scope)
+        Query("insert into p_estekhdam(code_estekhdam,noe_estekhdam,code_a,code_sh,code_b,code_da,code_dy) select isnull(max(code_estekhdam),0)+1,N'رسمی','0','0','0','0',@p0 from p_estekhdam where code_dy=@p1", other, Scope)
+    End Sub
+
     ' Double-clicks the row whose first cell holds text in the grid the window shows.
     Private Shared Sub Pick(ByVal f As Form, ByVal text As String)
         Application.RaiseIdle(EventArgs.Empty)

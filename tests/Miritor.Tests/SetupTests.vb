@@ -134,15 +134,11 @@ Partial Public Class PayrollTests
         Dim renamed As String = name & " اصلاح"
         Dim listed As String() = Nothing
         Dim types As String() = Nothing
-        Session()
-        Query("insert into p_sal_mali(code,name,shoro,payan,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) select code,name,shoro,payan,sabt,flag,'0','0','0','0',@p0 from p_sal_mali where code_dy=@p1", other, Scope)
+        SecondCouncil(other)
         Query("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,code_h,code_a,code_sh,code_b,code_da,code_dy) select salmali,7,1,1,N'دستمزد کارکنان','7101','0','0','0','0',@p0 from moein_hasab where code_h='701001' and code_dy=@p1", other, Scope)
         Try
             Payroll(EmploymentType("قراردادی " & Guid.NewGuid().ToString("N").Substring(0, 6)),
-                    Window(Of Frm_Main_payroll)(Sub(main)
-                                                    Query("insert into p_estekhdam(code_estekhdam,noe_estekhdam,code_a,code_sh,code_b,code_da,code_dy) select code_estekhdam,N'رسمی','0','0','0','0',@p0 from p_estekhdam where code_dy=@p1", other, Scope)
-                                                    Click(main, "معرفیذخیرهسنواتToolStripMenuItem")
-                                                End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیذخیرهسنواتToolStripMenuItem")),
                     Window(Of D_Frm_Av_Sanavat)(Sub(f)
                                                     Click(f, "NewToolStripButton")
                                                     Field(Of Control)(f, "TextBox2").Text = name
@@ -175,6 +171,62 @@ Partial Public Class PayrollTests
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.Equal({7, 1, 1, 0}, {0, 1, 2, 3}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
         Assert.Equal(1, Query("select name_Sanavat from p_av_moarefi_Sanavat where name_Sanavat=@p0", renamed).Rows.Count)
+    End Sub
+
+    ' "معرفی مرخصی": a leave type on a work-time item that "معرفی کارکرد" made, with its properties
+    ' for a new employment type, is listed with that type's name. The company's second council,
+    ' whose employment types have the same codes and other names (its type of that code made
+    ' first), changes nothing.
+    <Fact>
+    Public Sub LeaveTypeIsListedWithTheCouncilsEmploymentType()
+        Dim other As String = "9902"
+        Dim type As String = "پیمانی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim item As String = "مرخصی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As Integer
+        Dim listed As String() = Nothing
+        SecondCouncil(other)
+        Try
+            Payroll(EmploymentType(type),
+                    Window(Of Frm_Main_payroll)(Sub(main)
+                                                    code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)
+                                                    Click(main, "معرفیکارکردToolStripMenuItem")
+                                                End Sub),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           Click(f, "NewToolStripButton")
+                                                           Field(Of Control)(f, "TextBox2").Text = item
+                                                           Click(f, "SaveToolStripButton")
+                                                           ClickRow(Field(Of DataGridView)(f, "DataGridView3"), 0, CStr(code))
+                                                           Tab(f, "TabControl2", "TabItem4")
+                                                           Field(Of Control)(f, "TextBoxX10").Text = CStr(Year)
+                                                           Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
+                                                           Field(Of Control)(f, "TextBoxX11").Text = CStr(Year)
+                                                           Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = 0
+                                                           Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
+                                                           Click(f, "SaveToolStripButton")
+                                                           f.Close()
+                                                       End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                      Click(f, "newToolStripButton")
+                                                      Press(f, "TextBoxX1", Keys.F1)
+                                                  End Sub),
+                    Window(Of F1_Frm_Av_karkard)(Sub(picker) Pick(picker, item)),
+                    Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                      Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
+                                                      Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
+                                                      Click(f, "saveToolStripButton")
+                                                      Tab(f, "TabControl2", "TabItem1")
+                                                      Application.RaiseIdle(EventArgs.Empty)
+                                                      listed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(0).Value & "") = item).Select(Function(r) Trim(r.Cells(1).Value & "")).ToArray()
+                                                      f.Close()
+                                                  End Sub))
+        Finally
+            For Each table As String In {"p_sal_mali", "p_estekhdam"}
+                Query("delete from " & table & " where code_dy=@p0", other)
+            Next
+        End Try
+        Assert.True(Query("select code_morakhasi from p_av_moarefi_morakhasi where name_karkard=@p0", item).Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal({type}, listed)
     End Sub
 
     ' "معرفی شهرها": a country saved on the first tab and opened there (double click) lists on the
