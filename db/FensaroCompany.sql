@@ -7384,9 +7384,11 @@ GO
 
 CREATE VIEW [dbo].[View_Khanevar_RizMohasebat] AS
 SELECT b.*,
+       z.Address AS [AddressRiz],
        z.BedehiGabli AS [BedehiGabli],
        z.DateDaryaft AS [DateDaryaft],
        m.DateMohasebe AS [DateMohasebe],
+       z.FishDaryaft AS [FishDaryaft],
        m.IdAvarez AS [IdAvarez],
        z.IdGabz AS [IdGabz],
        z.IdMohasebe AS [IdMohasebe],

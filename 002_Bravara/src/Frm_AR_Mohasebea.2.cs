@@ -242,7 +242,7 @@ namespace Bravara
                     
                     for (i = 0; i <= tbl.Rows.Count - 1; ++i)
                     {
-                        ClsFunction.FunQry(false, " update Table_AR_Mohasebe_ZirList set ArzeshAfzode='" + ClsFunction.Val(tbl.Rows[i]["ArzeshAfzode"].ToString()) + "'  where code_dy='" + ClsFunction.code_dy + "' and  IdMohasebe='" + ListMohasebe + "' and Id='" + tbl.Rows[i]["Id"].ToString() + "'");    
+                        ClsFunction.FunQry(false, " update Table_AR_Mohasebe_ZirList set ArzeshAfzode='" + ClsFunction.Val(tbl.Rows[i]["ArzeshAfzode"].ToString()) + "'  where code_dy='" + ClsFunction.code_dy + "' and  IdMohasebe='" + ListMohasebe + "' and Id='" + tbl.Rows[i]["IdRiz"].ToString() + "'");    
                     }
                      
                 }

@@ -180,7 +180,7 @@ namespace Bravara
                                            " update Table_AR_Mohasebe_ZirList set ArzeshAfzode='" +
                                            ClsFunction.Val(dt.Rows[i]["ArzeshAfzode"].ToString()) +
                                            "'  where code_dy='" + ClsFunction.code_dy + "' and  IdMohasebe='" +
-                                           ListMohasebe + "' and Id='" + SqlText(dt.Rows[i]["Id"].ToString()) + "'");
+                                           ListMohasebe + "' and Id='" + SqlText(dt.Rows[i]["IdRiz"].ToString()) + "'");
                     }
                 }
             }
@@ -252,7 +252,7 @@ namespace Bravara
                                                " update Table_AR_Mohasebe_ZirList set ArzeshAfzode='" +
                                                ClsFunction.Val(dt.Rows[i]["ArzeshAfzode"].ToString()) +
                                                "'  where code_dy='" + ClsFunction.code_dy + "' and  IdMohasebe='" +
-                                               ListMohasebe + "' and Id='" + SqlText(dt.Rows[i]["Id"].ToString()) + "'");
+                                               ListMohasebe + "' and Id='" + SqlText(dt.Rows[i]["IdRiz"].ToString()) + "'");
                         }
                     }
                 }

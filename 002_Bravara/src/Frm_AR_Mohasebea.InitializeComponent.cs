@@ -118,6 +118,11 @@ namespace Bravara
             this.ToolStripMenuItem1.Text = "حذف";
             this.ToolStripMenuItem2.Text = "چاپ";
             this.DgRiz.ContextMenuStrip = this.ContextMenuStrip1;
+            // The bill lines' columns at the places the code reads them by position (UpdateRows, deleteRow,
+            // ResetRizMohasebat, the prints): 0 the line's key, 5 to 15 its amounts, dates, slip and address.
+            foreach (string column in new[] { "IdRiz", "shomaregabz", "NameTag", "LastNameTag", "CodeMelli", "MablaghAvarez", "Moavaghe", "Takhfif",
+                "MablaghDoreRow", "ArzeshAfzode", "BedehiGabli", "TalabGabli", "SumMablagh", "DateDaryaft", "FishDaryaft", "AddressRiz" })
+                this.DgRiz.RootTable.Columns.Add(column).DataMember = column;
             this.BindingNavigator1.Items.Add(this.toolStripSeparator1);
             this.BindingNavigator1.Items.Add(this.BindingNavigatorSeparator);
             this.BindingNavigator1.Items.Add(this.SaveButton);

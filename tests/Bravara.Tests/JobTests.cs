@@ -346,6 +346,72 @@ public partial class JobTests
 
 public partial class JobTests
 {
+    // J11: the bill lines of a group run (a second run of the refuse levy, deleted at the end, as the
+    // other jobs read the first): a discount typed on the second resident's line is stored on that
+    // line alone, a discount over the line's levy and arrears is refused, and deleting that line
+    // (the grid's row menu) removes it alone.
+    [Fact]
+    public void GroupLevyRunLinesAreDiscountedAndDeletedOneByOne()
+    {
+        string run = null;
+        InMain(main =>
+        {
+            GroupRun(main);
+            Command(main, "buttonCommand30");
+            var form = Tab<Frm_AR_Mohasebea>(main);
+            Field<DevComponents.DotNetBar.TabControl>(form, "tab1").SelectedTabIndex = 0;
+            Click(form, "NewButton");
+            string year = ClsFunction.MiladiToShamsi(DateTime.Now.Year + "", DateTime.Now.Month + "", DateTime.Now.Day + "").Substring(0, 4);
+            TypeAndLeave(form, "TName", "زباله");
+            Type(form, "TDateMohasebe", (int.Parse(year) + 1) + "/01/01");
+            Type(form, "TAzDate", "1404/01/01");
+            Type(form, "TTaDate", "1404/12/29");
+            Type(form, "TMohlat", "30");
+            InDialog(() => Click(form, "BSelect"), ashkhas => Click(ashkhas, "BAllForward"));
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            var list = Field<Janus.Windows.GridEX.GridEX>(form, "DgList");
+            list.Row = list.RowCount - 1;
+            Invoke(list, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+            run = Field<Control>(form, "TId").Text.Trim();
+            Click(form, "MohasebeButton");
+            string[] Lines() => Rows("select Id, IdKanevar, IdAfrad, Moavaghe, Takhfif, Address from Table_AR_Mohasebe_ZirList where code_dy=@p0 and IdMohasebe=@p1 order by Id", RegisteredVillage.CodeDy, run);
+            string[] before = Lines();
+            Assert.Equal(3, before.Length);
+
+            Answering(DialogResult.Yes, () => Click(form, "EditButton"));
+            var grid = Field<Janus.Windows.GridEX.GridEX>(form, "DgRiz");
+            grid.Row = 1;
+            string line = grid.GetRow(1).Cells[0].Value.ToString();
+            Assert.Equal(before[1].Split(' ')[0], line);
+            Assert.Empty(Answering(DialogResult.OK, () => TypeCell(grid, 7, "20000")));
+            string[] discounted = Lines();
+            Assert.Equal(new[] { before[0], before[2] }, new[] { discounted[0], discounted[2] });
+            Assert.Equal(before[1].Split(' ').Take(4).Concat(new[] { "20000.00" }), discounted[1].Split(' ').Take(5));
+
+            DataRow amounts = Sql("select MablaghAvarez, Moavaghe from Table_AR_Mohasebe_ZirList where code_dy=@p0 and IdMohasebe=@p1 and Id=@p2", RegisteredVillage.CodeDy, run, line).Rows[0];
+            decimal over = Convert.ToDecimal(amounts[0]) + Convert.ToDecimal(amounts[1]) + 1;
+            grid.Row = 1;
+            Assert.Contains("مبلغ تخفیف بزرگتر از جمع مبلغ عوارض و معوقه است", Answering(DialogResult.OK, () => TypeCell(grid, 7, over.ToString())));
+            Assert.Equal(discounted, Lines());
+
+            grid.Row = 1;
+            var menu = Field<ContextMenuStrip>(form, "ContextMenuStrip1");
+            Answering(DialogResult.Yes, () => Invoke(menu, "OnItemClicked", new ToolStripItemClickedEventArgs(Field<ToolStripItem>(form, "ToolStripMenuItem1"))));
+            Assert.Equal(new[] { discounted[0], discounted[2] }, Lines());
+
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            Field<DevComponents.DotNetBar.TabControl>(form, "tab1").SelectedTabIndex = 0;
+            list.Row = list.RowCount - 1;
+            Invoke(list, "OnMouseDown", new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+            Answering(DialogResult.Yes, () => Click(form, "EditButton"));
+            Answering(DialogResult.Yes, () => Click(form, "DeleteButton"));
+        });
+        Assert.Empty(Rows("select Id from Table_AR_Mohasebe where code_dy=@p0 and Id=@p1 union all select Id from Table_AR_Mohasebe_ZirList where code_dy=@p0 and IdMohasebe=@p1", RegisteredVillage.CodeDy, run));
+    }
+}
+
+public partial class JobTests
+{
     // J23: the support user (code 110) releases the edit locks of a household and a lookup entry
     // open for editing (the edits are then saved), then deletes the village's data.
     [Fact]
