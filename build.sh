@@ -82,10 +82,12 @@ if [ -s obj/display ]; then export DISPLAY=":$(head -1 obj/display)"; else echo 
 passed=0; failed=0
 for t in tests/*/*.??proj; do
   [ -e "$t" ] || continue
-  dotnet test -nologo "$t" 2>&1 | tee obj/test.log; rc=$?
   # Mono's test host now and then dies natively (heap corruption, "free(): invalid ..."; README
-  # "Under Mono"): such a project runs once more.
-  if grep -q "Test host process crashed" obj/test.log; then dotnet test -nologo "$t" 2>&1 | tee obj/test.log; rc=$?; fi
+  # "Under Mono"), or hangs as it dies, which the blame collector stops after five minutes on a
+  # test: such a project runs once more.
+  hang="--blame-hang-timeout 5m --blame-hang-dump-type none"
+  dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?
+  if grep -q "Test host process crashed" obj/test.log; then dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?; fi
   [ $rc = 0 ] || fail=1
   line=$(grep -E "(Passed|Failed)! +- Failed: +[0-9]+, Passed: +[0-9]+" obj/test.log | tail -1)
   if [ -z "$line" ]; then fail=1; continue; fi
