@@ -240,11 +240,6 @@ peyvast_sal:
 
         End Try
 
-        Form_salmali.TextBoxX1.Text = cod
-        Form_salmali.TextBoxX2.Text = Trim(TextBoxX2.Text)
-        Form_salmali.TextBoxX3.Text = Trim(TextBoxX3.Text)
-        Form_salmali.TextBoxX4.Text = Trim(TextBoxX4.Text)
-        Form_salmali.ComboBox1.Text = Trim(ComboBox1.Text)
         Try
 
 
@@ -257,6 +252,11 @@ peyvast_sal:
                 Form_salmali.code_da = set_data.code_da
                 Form_salmali.code_sh = set_data.code_sh
                 Form_salmali.db_show()
+                Form_salmali.TextBoxX1.Text = cod
+                Form_salmali.TextBoxX2.Text = Trim(TextBoxX2.Text)
+                Form_salmali.TextBoxX3.Text = Trim(TextBoxX3.Text)
+                Form_salmali.TextBoxX4.Text = Trim(TextBoxX4.Text)
+                Form_salmali.ComboBox1.Text = Trim(ComboBox1.Text)
                 Form_salmali.sabt()
             End If
 
