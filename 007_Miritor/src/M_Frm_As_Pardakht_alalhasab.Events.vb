@@ -43,6 +43,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         ' While a list with an amount is open, New is disabled (t8_TextChanged).
         If Not ToolStripButton15.Enabled Then Exit Sub
         sabtsanad = False
+        t8.Clear()
         t3.Text = " "
         t1.Text = " "
         t1.Clear()

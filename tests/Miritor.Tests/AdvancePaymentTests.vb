@@ -119,4 +119,40 @@ Partial Public Class PayrollTests
         Assert.Equal("2,000,000", total)
         Assert.DoesNotContain("اطلاعات فوق ثبت نشده است", Shown)
     End Sub
+
+    ' An Aban list of the paid person saved without a voucher, then "جدید": the list is empty, as at
+    ' Shown (no total, the code and New open), and Escape closes it.
+    <Fact>
+    Public Sub NewAfterSavedAdvancePaymentGivesAnEmptyListThatCloses()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim total As String = "", type As String = "", open As Boolean
+        Payroll(AdvanceAccount(paid),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سندپرداختعلیالحسابToolStripMenuItem")),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of Control)(f, "t4").Text = CStr(paid.Type)
+                                                           Field(Of Control)(f, "t6").Text = CStr(Year)
+                                                           Field(Of ComboBox)(f, "c1").SelectedIndex = 7
+                                                           Click(f, "ButtonX6")
+                                                       End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab_Per)(Sub(f)
+                                                               ClickRow(Field(Of DataGridView)(f, "DataGridView1"), 0, paid.Code)
+                                                               Click(f, "ButtonX2")
+                                                               TypeInto(Field(Of DataGridView)(f, "DataGridView2"), paid.Code, 3, "3000000")
+                                                               f.Close()
+                                                           End Sub),
+                Window(Of M_Frm_As_Pardakht_alalhasab)(Sub(f)
+                                                           Field(Of CheckBox)(f, "CheckBx3").Checked = True
+                                                           Click(f, "ToolStripButton10")
+                                                           Click(f, "ToolStripButton15")
+                                                           total = Field(Of Control)(f, "t8").Text
+                                                           type = Field(Of Control)(f, "t4").Text
+                                                           open = Field(Of Control)(f, "t1").Enabled AndAlso Field(Of ToolStripItem)(f, "ToolStripButton15").Enabled
+                                                           Invoke(f, "M_Frm_As_Pardakht_alalhasab_KeyDown", f, New KeyEventArgs(Keys.Escape))
+                                                       End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Assert.DoesNotContain(Application.OpenForms.OfType(Of M_Frm_As_Pardakht_alalhasab)(), Function(x) x.Visible)))
+        Assert.Equal("", total)
+        Assert.Equal("", type)
+        Assert.True(open)
+        Assert.DoesNotContain("اطلاعات فوق ثبت نشده است", Shown)
+    End Sub
 End Class
