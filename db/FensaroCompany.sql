@@ -5884,27 +5884,6 @@ CREATE TABLE [dbo].[d_vorod_show] (
 )
 GO
 
--- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
--- (daryaft2, with the accounts, parties and bank its filter narrows by), its state (vaziat), bank and
--- dates; date_d, the date its latest stage is filtered on, is the date it was received; the income
--- account of its first share (daryaft_daramad) and the receipt's income party (daryaft1), as daryaft_show.
-CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
-SELECT d.*,
-       d.name_bank AS name_h_bank,
-       (SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_groh = d.code_gv_h_a AND z.code_m = d.code_zv_h_a AND z.salmali = d.salmali AND z.code_a = d.code_a AND z.code_sh = d.code_sh
-           AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami,
-       d.name_bank AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
-       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_g_daramad_r],
-       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_k_daramad_r],
-       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_m_daramad_r],
-       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t_daramad_r],
-       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t2_daramad_r],
-       (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_gv_daramad],
-       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_zv_daramad]
-FROM dbo.daryaft2 AS d
-WHERE d.mablag_chek > 0
-GO
-
 CREATE TABLE [dbo].[daryaftmaliprint] (
     [noe] smallint NULL,
     [code_d] int NULL,
@@ -7356,6 +7335,29 @@ SELECT b.*,
 FROM dbo.[shobe] AS b
 LEFT JOIN dbo.[bank] AS k ON k.[code_b] = b.[code_b] AND k.[code_a] = b.[code_a] AND k.[code_sh] = b.[code_sha]
      AND k.[code_ba] = b.[code_b1] AND k.[code_da] = b.[code_da] AND k.[code_dy] = b.[code_dy]
+GO
+
+-- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
+-- (daryaft2, with the accounts, parties and bank its filter narrows by), its state (vaziat), bank and
+-- dates; its branch (shobe_show) and deposit account (nagde_vagozari_bank_max) as daryaft_show_kol; date_d, the date its latest stage is filtered on, is the date it was received; the income
+-- account of its first share (daryaft_daramad) and the receipt's income party (daryaft1), as daryaft_show.
+CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
+SELECT d.*,
+       (SELECT TOP (1) n.name_h_bank FROM dbo.nagde_vagozari_bank_max AS n WHERE n.id_r = d.IdNagde AND n.id = d.id AND n.salmali = d.salmali AND n.code_a = d.code_a AND n.code_sh = d.code_sh
+           AND n.code_b = d.code_b AND n.code_da = d.code_da AND n.code_dy = d.code_dy) AS name_h_bank,
+       (SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_groh = d.code_gv_h_a AND z.code_m = d.code_zv_h_a AND z.salmali = d.salmali AND z.code_a = d.code_a AND z.code_sh = d.code_sh
+           AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami,
+       (SELECT TOP (1) s.name_b + N' - ' + s.name FROM dbo.shobe_show AS s WHERE s.code = d.code_bank_shobe AND s.code_a = d.code_a AND s.code_sha = d.code_sh AND s.code_ba = d.code_b
+           AND s.code_da = d.code_da AND s.code_dy = d.code_dy) AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
+       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_g_daramad_r],
+       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_k_daramad_r],
+       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_m_daramad_r],
+       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t_daramad_r],
+       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t2_daramad_r],
+       (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_gv_daramad],
+       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_zv_daramad]
+FROM dbo.daryaft2 AS d
+WHERE d.mablag_chek > 0
 GO
 
 CREATE VIEW [dbo].[tafsili_hasab2_a] AS

@@ -89,7 +89,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
         For i As Integer = 0 To dt.Rows.Count - 1
             If dt.Columns.Contains("r") Then dt.Rows(i)("r") = i + 1
         Next
-        Dim names As New List(Of String)({"id", "r", "noe_chek", "mablag_chek", "sh_chek", "date_chek", "date_chek_asli", "datetavafogi", "sh_jari", "name_bank_shobe", "code_h_daramad", "mablag_chek_daramad", "code_h_bank", "mablag_chek_bank", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
+        Dim names As New List(Of String)({"id", "r", "vaziat_farsi", "noe_chekA", "mablag_chek", "sh_chek", "date_chek", "datetavafogi", "sh_jari", "name_bank_shobe", "code_h_daramad", "mablag_chek_daramad", "code_h_bank", "mablag_chek_bank", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
         names.AddRange(Tail())
         names.AddRange({"sanad", "vaziat", "r", "code_d", "namedaramad"})
         Bind(DataGridView11, dt, names)

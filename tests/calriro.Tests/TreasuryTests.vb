@@ -578,7 +578,7 @@ Public Class TreasuryTests
     ' it in a new voucher. The year's defaults hold the cheque accounts (off the balance sheet), as the
     ' defaults window sets them; the legal pair is the one the fiscal-year window made. parties: further
     ' cheques of 100,000 (123457 on), each in a row made from the first ("ایجاد سطر" on it), typed, with
-    ' its income and related party 3-p picked.
+    ' its bank branch (تجارت - 6677), income and related party 3-p picked.
     Private Function ReceivedCheque(w As Opened, y As Integer, Optional due As String = Nothing, Optional parties As Integer() = Nothing) As List(Of String)
         Dim gd As Integer = modPublic.CodeGDaramad
         Exec("delete from daryaft1 where salmali=@y and code_dy='0'; delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'; delete from nagde_vagozari_daryafty2 where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'; delete from pish_farz where salmali=@y and code_dy='0' and r not in (13,14)", args:={"@y", y})
@@ -593,13 +593,13 @@ Public Class TreasuryTests
         Account(y, "عوارض", gd, 1, 3)
         ' The bank and branch (the banks window's tables), the related party of the cheques account and
         ' that of the income 'عوارض', as the chart keeps them.
-        Exec("delete from zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from shobe where code=91 and code_dy='0'; delete from bank where code_b='91' and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,N'کریمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,@g,1,3,0,0,1,@h,'51','0','0','0','0','0')", args:={"@y", y, "@g", gd, "@h", gd & "01003"})
+        Exec("delete from zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from ertabat_zirgroh_vabaste where salmali=@y and code_groh in (3,5) and code_dy='0'; delete from shobe where code in (91,92) and code_dy='0'; delete from bank where code_b in ('91','92') and code_dy='0'; insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('91',N'ملت','0','0','0','0','0'); insert into bank (code_b,name_b,code_a,code_sh,code_ba,code_da,code_dy) values ('92',N'تجارت','0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (91,'91','5566',0,'0','0','0','0','0'); insert into shobe (code,code_b,fax,En,code_a,code_sha,code_b1,code_da,code_dy) values (92,'92','6677',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,N'احمدی',0,'0','0','0','0','0'); insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,N'کریمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,1,9,15,1,0,0,1,'915001','31','0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,5,1,@g,1,3,0,0,1,@h,'51','0','0','0','0','0')", args:={"@y", y, "@g", gd, "@h", gd & "01003"})
         If parties IsNot Nothing Then Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,name_m,gofl,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,2,N'رحیمی',0,'0','0','0','0','0'); insert into ertabat_zirgroh_vabaste (salmali,code_groh,code_zirgroh,code_g,code_k,code_m,code_t,code_t2,ertabat,code_h,code_v,code_a,code_sh,code_b,code_da,code_dy) values (@y,3,2,9,15,1,0,0,1,'915001','32','0','0','0','0','0')", args:={"@y", y})
         Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_zirgroh") = "1")
         parties = If(parties, New Integer() {})
         Dim further As New List(Of Action(Of Form))
         For Each p In parties
-            further.AddRange(New Action(Of Form)() {Sub(x) Picking(x, gd & "01002"), Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = CStr(p))})
+            further.AddRange(New Action(Of Form)() {Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code") = "92"), Sub(x) Picking(x, gd & "01002"), Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = CStr(p))})
         Next
         Return ClickThrough(w.Item("دریافتToolStripMenuItem1"), New Action(Of Form)() {
             Sub(f)
@@ -629,7 +629,7 @@ Public Class TreasuryTests
                         g.CurrentCell = g.Rows(i).Cells(CInt(cell(0)))
                         Typing(g, CStr(cell(1)))
                     Next
-                    For Each c In {7, 9}
+                    For Each c In {6, 7, 9}
                         g.CurrentCell = g.Rows(i).Cells(c)
                         Key(g, Keys.F1)
                     Next
@@ -839,8 +839,9 @@ Public Class TreasuryTests
 
     ' The register (دفتر اسناد دریافتنی) closed after a party filter (F3) and opened again has no filter:
     ' its print (F6) holds the three cheques that its list shows once "حذف فیلتر" lists them, not the
-    ' last filter's two. Its first tab shows status, kind, amount, number and due date, each under
-    ' its own heading.
+    ' last filter's two. Its first tab shows status, kind, amount, number, due date, account number and
+    ' bank branch, each under its own heading; its second tab ("اسناد دریافتنی ریز"), listed again,
+    ' shows each cheque's status, kind, amount, number, due date and branch (two branches) as well.
     <Fact>
     Public Sub ReceivedChequesRegisterReopenedPrintsWhatItLists()
         set_narmafzar.system_daryaft = True
@@ -848,7 +849,7 @@ Public Class TreasuryTests
             Using w = AccountingWindow.Open()
                 Dim y As Integer = set_data.id_salmali
                 Dim seen = ReceivedCheque(w, y, parties:={1, 2})
-                Dim filtered As Integer = -1, printed As String = Nothing, listed As List(Of String()) = Nothing
+                Dim filtered As Integer = -1, printed As String = Nothing, listed As List(Of String()) = Nothing, detailed As List(Of String()) = Nothing
                 Dim party As Action(Of Form) = Sub(v) Choose(Ctl(Of DataGridView)(v, "DataGridView1"), Function(r) Bound(r, "code_groh") = "3" AndAlso Bound(r, "code_zirgroh") = "1")
                 seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
                     Sub(f)
@@ -866,12 +867,18 @@ Public Class TreasuryTests
                         Key(f, Keys.F6)
                         Press(f, "ToolStripButton1")
                         listed = Rows(Ctl(Of DataGridView)(f, "DataGridView1")).OrderBy(Function(r) r(5)).ToList()
+                        CallByName(Ctl(Of Control)(f, "TabControl1"), "SelectedTab", CallType.Let, Member(f, "TabItem2"))
+                        Press(f, "ToolStripButton1")
+                        detailed = Rows(Ctl(Of DataGridView)(f, "DataGridView11")).OrderBy(Function(r) r(5)).ToList()
                     End Sub,
                     Sub(g) printed = PrintedCheques(g)))
                 Assert.True(filtered = 2, String.Join(" / ", seen))
                 Assert.Equal("123456|123457|123458", String.Join("|", listed.Select(Function(r) r(5))))
                 Assert.Equal("123456|123457|123458", printed)
-                Assert.Equal({"نزد صندوق", "چک عادی", "400000", "123456", (ThisShamsiYear + 1) & "/01/15"}, listed(0).Skip(2).Take(5).ToArray())
+                Dim due As String = (ThisShamsiYear + 1) & "/01/15"
+                Assert.Equal({"نزد صندوق", "چک عادی", "400000", "123456", due, "7788", "ملت - 5566"}, listed(0).Skip(2).Take(7).ToArray())
+                Assert.Equal({"نزد صندوق|چک عادی|400000|123456|" & due & "|ملت - 5566", "نزد صندوق|چک عادی|100000|123457|" & due & "|تجارت - 6677", "نزد صندوق|چک عادی|100000|123458|" & due & "|تجارت - 6677"},
+                             detailed.Select(Function(r) String.Join("|", r.Skip(2).Take(5).Concat({r(9)}))).ToArray())
             End Using
         Finally
             set_narmafzar.system_daryaft = False
