@@ -6348,19 +6348,6 @@ WHERE m.salmali = @code_salmali AND m.start_date >= @shoro AND m.start_date <= @
   AND h.code_estakhdam = @code_estekhdam AND ISNULL(m.flag, 0) = 0)
 GO
 
--- Leave types with the settings in force in month @sal/@mah (F1_Frm_morakhasiha's pickers).
-CREATE FUNCTION [dbo].[morakhasie_motabar_avaldore] (@sal int, @mah int) RETURNS table AS RETURN (
-SELECT m.name_karkard, m.noe_morakhasi, CAST(NULL AS nvarchar(50)) AS mabna, m.megyas, m.code_morakhasi, k.code_khososiat,
-       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
-       m.code_estekhdam, k.code_a, k.code_sh, k.code_b, k.code_da, k.code_dy
-FROM dbo.p_av_morakhasi_khososiat AS k
-     INNER JOIN dbo.p_av_moarefi_morakhasi AS m ON m.code_morakhasi = k.code_morakhasi AND m.code_a = k.code_a AND m.code_sh = k.code_sh AND m.code_b = k.code_b AND m.code_da = k.code_da AND m.code_dy = k.code_dy
-WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
-  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
-        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND x.code_a = k.code_a AND x.code_sh = k.code_sh AND x.code_b = k.code_b AND x.code_da = k.code_da AND x.code_dy = k.code_dy
-          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
-GO
-
 -- Payroll voucher of employment type @code_estekhdam for month @sal/@mah of the village @code_da/@code_dy,
 -- one line per pay result (M_Frm_As_Asnad_Riz.db_show sums them per account and keeps the net side;
 -- its checks before the call name the accounts used: p_ep_hasab for each person's net pay, p_shobe for
@@ -6933,18 +6920,36 @@ FROM dbo.[p_av_moarefi_mazaya] AS b
 GO
 
 -- A leave type with the work-time item property it stands on (p_av_karkard_khososiat: its kind, the
--- leave's mabna, and its start) and its employment type's name, one row for each council that has the
--- type (p_estekhdam, numbered per council) with that council's codes and values: D_Frm_Av_Morakhasi
--- writes leave types without a council's codes, and lists them for the council in session.
+-- leave's mabna, and its start) and its employment type's name, one row for each council that holds the
+-- item property, with that council's codes and values (the type's name empty where the council lacks the
+-- type): D_Frm_Av_Morakhasi writes leave types without a council's codes, and lists them for the council
+-- in session.
 CREATE VIEW [dbo].[p_av_moarefi_morakhasi_show] AS
 SELECT b.code_morakhasi, b.name_karkard, b.code_makhfi_karkard, b.code_estekhdam, b.noe_morakhasi, b.megyas, b.Sabt, b.flag,
-       e.code_a, e.code_sh, e.code_b, e.code_da, e.code_dy, e.noe_estekhdam,
-       (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [mabna],
-       (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [mahe_ejra_karkard],
-       (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND x.[code_estekhdam] = e.[code_estekhdam] AND x.[code_a] = e.[code_a] AND x.[code_sh] = e.[code_sh] AND x.[code_b] = e.[code_b] AND x.[code_da] = e.[code_da] AND x.[code_dy] = e.[code_dy]) AS [sale_ejra_karkard]
+       c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy,
+       (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [noe_estekhdam],
+       (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [mabna],
+       (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [mahe_ejra_karkard],
+       (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [sale_ejra_karkard]
 FROM dbo.[p_av_moarefi_morakhasi] AS b
-     INNER JOIN dbo.p_estekhdam AS e ON CAST(e.code_estekhdam AS nvarchar(50)) = b.code_estekhdam
-       AND e.code_a = ISNULL(b.code_a, e.code_a) AND e.code_sh = ISNULL(b.code_sh, e.code_sh) AND e.code_b = ISNULL(b.code_b, e.code_b) AND e.code_da = ISNULL(b.code_da, e.code_da) AND e.code_dy = ISNULL(b.code_dy, e.code_dy)
+     INNER JOIN (SELECT DISTINCT name_karkard, code_makhfi, code_estekhdam, code_a, code_sh, code_b, code_da, code_dy FROM dbo.p_av_karkard_khososiat) AS c
+       ON c.name_karkard = b.name_karkard AND CAST(c.code_makhfi AS nvarchar(50)) = b.code_makhfi_karkard AND CAST(c.code_estekhdam AS nvarchar(50)) = b.code_estekhdam
+       AND c.code_a = ISNULL(b.code_a, c.code_a) AND c.code_sh = ISNULL(b.code_sh, c.code_sh) AND c.code_b = ISNULL(b.code_b, c.code_b) AND c.code_da = ISNULL(b.code_da, c.code_da) AND c.code_dy = ISNULL(b.code_dy, c.code_dy)
+GO
+
+-- Leave types whose settings (p_av_morakhasi_khososiat) are in force in month @sal/@mah, once for each
+-- council p_av_moarefi_morakhasi_show gives them in, with its codes and mabna (F1_Frm_morakhasiha's
+-- pickers take the council in session's rows); D_Frm_Av_Morakhasi writes both without a council's codes.
+CREATE FUNCTION [dbo].[morakhasie_motabar_avaldore] (@sal int, @mah int) RETURNS table AS RETURN (
+SELECT m.name_karkard, m.noe_morakhasi, m.mabna, m.megyas, m.code_morakhasi, k.code_khososiat,
+       k.sagfe_m_rooz, k.sagfe_m_saat, k.sagfe_m_dagige, k.zakhire_m_rooz, k.zakhire_m_saat, k.zakhire_m_dagige,
+       m.code_estekhdam, m.code_a, m.code_sh, m.code_b, m.code_da, m.code_dy
+FROM dbo.p_av_morakhasi_khososiat AS k
+     INNER JOIN dbo.p_av_moarefi_morakhasi_show AS m ON CAST(m.code_morakhasi AS nvarchar(50)) = k.code_morakhasi AND m.code_a = ISNULL(k.code_a, m.code_a) AND m.code_sh = ISNULL(k.code_sh, m.code_sh) AND m.code_b = ISNULL(k.code_b, m.code_b) AND m.code_da = ISNULL(k.code_da, m.code_da) AND m.code_dy = ISNULL(k.code_dy, m.code_dy)
+WHERE (k.geyre_faal = 0 OR k.geyre_faal IS NULL)
+  AND CAST(k.sale_ejra AS int) * 100 + CAST(k.mahe_ejra AS int) = (SELECT MAX(CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int))
+        FROM dbo.p_av_morakhasi_khososiat AS x WHERE x.code_morakhasi = k.code_morakhasi AND m.code_a = ISNULL(x.code_a, m.code_a) AND m.code_sh = ISNULL(x.code_sh, m.code_sh) AND m.code_b = ISNULL(x.code_b, m.code_b) AND m.code_da = ISNULL(x.code_da, m.code_da) AND m.code_dy = ISNULL(x.code_dy, m.code_dy)
+          AND CAST(x.sale_ejra AS int) * 100 + CAST(x.mahe_ejra AS int) <= @sal * 100 + @mah))
 GO
 
 -- The severance reserve items with their account, one row per fiscal year (salmali) of each council

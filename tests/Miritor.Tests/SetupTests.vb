@@ -176,35 +176,21 @@ Partial Public Class PayrollTests
     ' "معرفی مرخصی": a leave type on a work-time item that "معرفی کارکرد" made, with its properties
     ' for a new employment type, is listed with that type's name. The company's second council,
     ' whose employment types have the same codes and other names (its type of that code made
-    ' first), changes nothing.
+    ' first), changes nothing. A leave type on a village default item of type 3, which F1 offers, is
+    ' listed too, with the council's name of type 3: none while the council lacks that type.
     <Fact>
     Public Sub LeaveTypeIsListedWithTheCouncilsEmploymentType()
         Dim other As String = "9902"
         Dim type As String = "پیمانی " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim item As String = "مرخصی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim village As String = Nothing
         Dim code As Integer
         Dim listed As String() = Nothing
         SecondCouncil(other)
         Try
             Payroll(EmploymentType(type),
-                    Window(Of Frm_Main_payroll)(Sub(main)
-                                                    code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)
-                                                    Click(main, "معرفیکارکردToolStripMenuItem")
-                                                End Sub),
-                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
-                                                           Click(f, "NewToolStripButton")
-                                                           Field(Of Control)(f, "TextBox2").Text = item
-                                                           Click(f, "SaveToolStripButton")
-                                                           ClickRow(Field(Of DataGridView)(f, "DataGridView3"), 0, CStr(code))
-                                                           Tab(f, "TabControl2", "TabItem4")
-                                                           Field(Of Control)(f, "TextBoxX10").Text = CStr(Year)
-                                                           Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
-                                                           Field(Of Control)(f, "TextBoxX11").Text = CStr(Year)
-                                                           Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = 0
-                                                           Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
-                                                           Click(f, "SaveToolStripButton")
-                                                           f.Close()
-                                                       End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main) code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)),
+                    WorkItem(item, Function() code),
                     Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
                     Window(Of D_Frm_Av_Morakhasi)(Sub(f)
                                                       Click(f, "newToolStripButton")
@@ -216,8 +202,23 @@ Partial Public Class PayrollTests
                                                       Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
                                                       Click(f, "saveToolStripButton")
                                                       Tab(f, "TabControl2", "TabItem1")
+                                                      Click(f, "newToolStripButton")
+                                                      Press(f, "TextBoxX1", Keys.F1)
+                                                  End Sub),
+                    Window(Of F1_Frm_Av_karkard)(Sub(picker)
+                                                     Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
+                                                     Application.RaiseIdle(EventArgs.Empty)
+                                                     grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "3").Cells(0)
+                                                     village = Trim(grid.CurrentCell.Value & "")
+                                                     Invoke(picker, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(0, grid.CurrentRow.Index))
+                                                 End Sub),
+                    Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                      Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
+                                                      Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
+                                                      Click(f, "saveToolStripButton")
+                                                      Tab(f, "TabControl2", "TabItem1")
                                                       Application.RaiseIdle(EventArgs.Empty)
-                                                      listed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(0).Value & "") = item).Select(Function(r) Trim(r.Cells(1).Value & "")).ToArray()
+                                                      listed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) {item, village}.Contains(Trim(r.Cells(0).Value & ""))).Select(Function(r) Trim(r.Cells(0).Value & "") & ":" & Trim(r.Cells(1).Value & "")).ToArray()
                                                       f.Close()
                                                   End Sub))
         Finally
@@ -225,8 +226,9 @@ Partial Public Class PayrollTests
                 Query("delete from " & table & " where code_dy=@p0", other)
             Next
         End Try
+        Dim three As DataTable = Query("select noe_estekhdam from p_estekhdam where code_estekhdam=3 and code_dy=@p0", Scope)
         Assert.True(Query("select code_morakhasi from p_av_moarefi_morakhasi where name_karkard=@p0", item).Rows.Count = 1, String.Join(" / ", Shown))
-        Assert.Equal({type}, listed)
+        Assert.Equal({item & ":" & type, village & ":" & If(three.Rows.Count = 0, "", Trim(three.Rows(0)(0) & ""))}, listed)
     End Sub
 
     ' "معرفی شهرها": a country saved on the first tab and opened there (double click) lists on the

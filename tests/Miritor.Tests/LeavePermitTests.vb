@@ -1,0 +1,104 @@
+Imports Miritor
+
+Partial Public Class PayrollTests
+    ' "معرفی کارکرد": a work-time item with its properties for employment type code, by days, from
+    ' Farvardin of this year.
+    Private Shared Function WorkItem(ByVal name As String, ByVal type As Func(Of Integer)) As Stage()
+        Return {Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                       Click(f, "NewToolStripButton")
+                                                       Field(Of Control)(f, "TextBox2").Text = name
+                                                       Click(f, "SaveToolStripButton")
+                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView3"), 0, CStr(type()))
+                                                       Tab(f, "TabControl2", "TabItem4")
+                                                       Field(Of Control)(f, "TextBoxX10").Text = CStr(Year)
+                                                       Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
+                                                       Field(Of Control)(f, "TextBoxX11").Text = CStr(Year)
+                                                       Field(Of ComboBox)(f, "ComboBox7").SelectedIndex = 0
+                                                       Field(Of ComboBox)(f, "ComboBox8").SelectedIndex = 0
+                                                       Click(f, "SaveToolStripButton")
+                                                       f.Close()
+                                                   End Sub)}
+    End Function
+
+    ' "معرفی مرخصی", its window open: a leave type of kind (its index: 0 استحقاقی, 2 بدون حقوق),
+    ' monthly, on the work-time item picked with F1, then its properties in force from Farvardin of
+    ' this year, a ceiling of two days.
+    Private Shared Function LeaveType(ByVal item As String, ByVal kind As Integer) As Stage()
+        Return {Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Tab(f, "TabControl2", "TabItem1")
+                                                  Click(f, "newToolStripButton")
+                                                  Press(f, "TextBoxX1", Keys.F1)
+                                              End Sub),
+                Window(Of F1_Frm_Av_karkard)(Sub(picker) Pick(picker, item)),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = kind
+                                                  Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
+                                                  Click(f, "saveToolStripButton")
+                                                  Field(Of Control)(f, "sale_ejra").Text = CStr(Year)
+                                                  Field(Of ComboBox)(f, "mahe_ejra").SelectedIndex = 0
+                                                  Field(Of Control)(f, "sagfe_m_rooz").Text = "2"
+                                              End Sub)}
+    End Function
+
+    ' "مجوز مرخصی": the leave picker (F1 on the leave box, after the code of a person under a decree
+    ' of a new employment type) lists the leave types of that type whose properties are in force this month, each with the
+    ' mabna of its work-time item (روز), and picks one. The unpaid leave a paid one falls back on is
+    ' picked in "معرفی مرخصی" from the unpaid leave types of that mabna.
+    <Fact>
+    Public Sub LeavePermitPicksALeaveTypeInForce()
+        Dim suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim staff As String = CStr(New Random().Next(100000, 999999)), typeName As String = "کارگر " & suffix, type As Integer
+        Dim unpaid As String = "بی حقوق " & suffix, earned As String = "استحقاقی " & suffix
+        Dim ours As String() = {earned, unpaid}
+        Dim fallbacks As String() = Nothing, offered As String() = Nothing
+        Dim picked As String = Nothing
+        Dim typeCode As Func(Of Integer) = Function() type
+        Session()
+        Payroll(EmploymentType(typeName),
+                Window(Of Frm_Main_payroll)(Sub(m) type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", typeName)),
+                EarningFor("حقوق پایه", "حکمی", typeCode),
+                Person(staff, "علی", "رضایی"),
+                DecreeType("حکم استخدام"),
+                Decree(staff, "حکم استخدام", typeCode, typeName, 30000000D),
+                WorkItem(unpaid, typeCode), WorkItem(earned, typeCode),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
+                LeaveType(unpaid, 2),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f) Click(f, "saveToolStripButton")),
+                LeaveType(earned, 0),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Field(Of RadioButton)(f, "morakhasi_beduneHogug").Checked = True
+                                                  Press(f, "f1_beduneHogug", Keys.F1)
+                                              End Sub),
+                Window(Of F1_Frm_morakhasiha)(Sub(picker)
+                                                  fallbacks = Listed(picker).Where(Function(r) ours.Contains(r(0))).Select(Function(r) r(0)).ToArray()
+                                                  Pick(picker, unpaid)
+                                              End Sub),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Click(f, "saveToolStripButton")
+                                                  f.Close()
+                                              End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "مجوزمرخصیToolStripMenuItem")),
+                Window(Of D_Frm_Av_Morakhasi_Mojavez)(Sub(f)
+                                                          Field(Of Control)(f, "TextBox6").Text = staff
+                                                          Press(f, "TextBoxX5", Keys.F1)
+                                                      End Sub),
+                Window(Of F1_Frm_morakhasiha)(Sub(picker)
+                                                  offered = Listed(picker).Where(Function(r) ours.Contains(r(0))).Select(Function(r) r(0) & ":" & r(2)).OrderBy(Function(s) s).ToArray()
+                                                  Pick(picker, earned)
+                                              End Sub),
+                Window(Of D_Frm_Av_Morakhasi_Mojavez)(Sub(f)
+                                                          picked = Trim(Field(Of Control)(f, "TextBoxX5").Text)
+                                                          f.Close()
+                                                      End Sub))
+        Assert.Equal({unpaid}, fallbacks)
+        Assert.Equal({earned & ":روز", unpaid & ":روز"}.OrderBy(Function(s) s).ToArray(), offered)
+        Assert.Equal(earned, picked)
+    End Sub
+
+    ' The trimmed cells of each row of a picker's grid.
+    Private Shared Function Listed(ByVal picker As Form) As IEnumerable(Of String())
+        Application.RaiseIdle(EventArgs.Empty)
+        Return Field(Of DataGridView)(picker, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Trim(c.Value & "")).ToArray()).ToList()
+    End Function
+End Class
