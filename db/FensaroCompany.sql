@@ -6899,20 +6899,21 @@ FROM dbo.[p_av_moarefi_mazaya] AS b
 GO
 
 -- A leave type with the work-time item property it stands on (p_av_karkard_khososiat: its kind, the
--- leave's mabna, and its start) and its employment type's name, one row for each council that holds the
--- item property, with that council's codes and values (the type's name empty where the council lacks the
--- type): D_Frm_Av_Morakhasi writes leave types without a council's codes, and lists them for the council
--- in session.
+-- leave's mabna, and its start) and its employment type's name, one row for each council that has the
+-- type (p_estekhdam, numbered per council) or holds the item property, with that council's codes and
+-- values (the type's name empty where it lacks the type): D_Frm_Av_Morakhasi writes leave types without
+-- a council's codes, and lists them for the council in session.
 CREATE VIEW [dbo].[p_av_moarefi_morakhasi_show] AS
-SELECT b.code_morakhasi, b.name_karkard, b.code_makhfi_karkard, b.code_estekhdam, b.noe_morakhasi, b.megyas, b.Sabt, b.flag,
+SELECT DISTINCT b.code_morakhasi, b.name_karkard, b.code_makhfi_karkard, b.code_estekhdam, b.noe_morakhasi, b.megyas, b.Sabt, b.flag,
        c.code_a, c.code_sh, c.code_b, c.code_da, c.code_dy,
        (SELECT TOP (1) x.[noe_estekhdam] FROM dbo.[p_estekhdam] AS x WHERE CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [noe_estekhdam],
        (SELECT TOP (1) x.[noe_karkard] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [mabna],
        (SELECT TOP (1) x.[mahe_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [mahe_ejra_karkard],
        (SELECT TOP (1) x.[sale_ejra] FROM dbo.[p_av_karkard_khososiat] AS x WHERE x.[name_karkard] = b.[name_karkard] AND CAST(x.[code_makhfi] AS nvarchar(50)) = b.[code_makhfi_karkard] AND CAST(x.[code_estekhdam] AS nvarchar(50)) = b.[code_estekhdam] AND x.[code_a] = c.[code_a] AND x.[code_sh] = c.[code_sh] AND x.[code_b] = c.[code_b] AND x.[code_da] = c.[code_da] AND x.[code_dy] = c.[code_dy]) AS [sale_ejra_karkard]
 FROM dbo.[p_av_moarefi_morakhasi] AS b
-     INNER JOIN (SELECT DISTINCT name_karkard, code_makhfi, code_estekhdam, code_a, code_sh, code_b, code_da, code_dy FROM dbo.p_av_karkard_khososiat) AS c
-       ON c.name_karkard = b.name_karkard AND CAST(c.code_makhfi AS nvarchar(50)) = b.code_makhfi_karkard AND CAST(c.code_estekhdam AS nvarchar(50)) = b.code_estekhdam
+     INNER JOIN (SELECT CAST(code_estekhdam AS nvarchar(50)) AS code_estekhdam, CAST(NULL AS nvarchar(200)) AS name_karkard, CAST(NULL AS nvarchar(50)) AS code_makhfi, code_a, code_sh, code_b, code_da, code_dy FROM dbo.p_estekhdam
+       UNION SELECT CAST(code_estekhdam AS nvarchar(50)), name_karkard, CAST(code_makhfi AS nvarchar(50)), code_a, code_sh, code_b, code_da, code_dy FROM dbo.p_av_karkard_khososiat) AS c
+       ON c.code_estekhdam = b.code_estekhdam AND ISNULL(c.name_karkard, b.name_karkard) = b.name_karkard AND ISNULL(c.code_makhfi, b.code_makhfi_karkard) = b.code_makhfi_karkard
        AND c.code_a = ISNULL(b.code_a, c.code_a) AND c.code_sh = ISNULL(b.code_sh, c.code_sh) AND c.code_b = ISNULL(b.code_b, c.code_b) AND c.code_da = ISNULL(b.code_da, c.code_da) AND c.code_dy = ISNULL(b.code_dy, c.code_dy)
 GO
 

@@ -19,6 +19,9 @@ Partial Public Class PayrollTests
 
     Private Shared signedIn As Boolean
 
+    ' The council Payroll picks: the test council unless a test signs into another.
+    Private Shared Council As String = Scope
+
     ' Fensaro's state once its licence check has passed and the payroll entry ran: the company and
     ' system connections, the signed-in user (100, the council's administrator), the company, the
     ' edition (3, village councils), and the council registered in the company's coding.
@@ -134,7 +137,7 @@ Partial Public Class PayrollTests
         Dim all As New List(Of Stage)
         all.Add(Window(Of Form_Tarif_Deh_a)(Sub(picker)
                                                 Dim grid As DataGridView = Field(Of DataGridView)(picker, "DataGridView1")
-                                                Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells("code_dy").Value & "") = Scope)
+                                                Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells("code_dy").Value & "") = Council)
                                                 grid.CurrentCell = row.Cells("name_dy")
                                                 Invoke(picker, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(0, row.Index))
                                             End Sub))

@@ -176,16 +176,17 @@ Partial Public Class PayrollTests
     ' "معرفی مرخصی": a leave type on a work-time item that "معرفی کارکرد" made, with its properties
     ' for a new employment type, is listed with that type's name. The company's second council,
     ' whose employment types have the same codes and other names (its type of that code made
-    ' first), changes nothing. A leave type on a village default item of type 3, which F1 offers, is
-    ' listed too, with the council's name of type 3: none while the council lacks that type.
+    ' first), changes nothing. In a further council that has no employment type (registered with
+    ' the payroll's defaults, as the accounting program's council form does), a leave type on a
+    ' village default item of type 3, which F1 offers, is listed with its type's name empty.
     <Fact>
     Public Sub LeaveTypeIsListedWithTheCouncilsEmploymentType()
-        Dim other As String = "9902"
+        Dim other As String = "9902", bare As String = "9903"
         Dim type As String = "پیمانی " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim item As String = "مرخصی " & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim village As String = Nothing
         Dim code As Integer
-        Dim listed As String() = Nothing
+        Dim listed As String() = Nothing, villageListed As String() = Nothing
         SecondCouncil(other)
         Try
             Payroll(EmploymentType(type),
@@ -202,6 +203,16 @@ Partial Public Class PayrollTests
                                                       Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
                                                       Click(f, "saveToolStripButton")
                                                       Tab(f, "TabControl2", "TabItem1")
+                                                      Application.RaiseIdle(EventArgs.Empty)
+                                                      listed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(0).Value & "") = item).Select(Function(r) Trim(r.Cells(1).Value & "")).ToArray()
+                                                      f.Close()
+                                                  End Sub))
+            Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,N'دهیاری سوم',1)", bare)
+            Query("insert into p_sal_mali(code,name,shoro,payan,sabt,flag,code_a,code_sh,code_b,code_da,code_dy) select code,name,shoro,payan,sabt,flag,'0','0','0','0',@p0 from p_sal_mali where code_dy=@p1", bare, Scope)
+            Miritor.set_data.SabtPhishfarzPayُDeh("0", "0", "0", "0", bare)
+            Council = bare
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Morakhasi)(Sub(f)
                                                       Click(f, "newToolStripButton")
                                                       Press(f, "TextBoxX1", Keys.F1)
                                                   End Sub),
@@ -218,17 +229,21 @@ Partial Public Class PayrollTests
                                                       Click(f, "saveToolStripButton")
                                                       Tab(f, "TabControl2", "TabItem1")
                                                       Application.RaiseIdle(EventArgs.Empty)
-                                                      listed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) {item, village}.Contains(Trim(r.Cells(0).Value & ""))).Select(Function(r) Trim(r.Cells(0).Value & "") & ":" & Trim(r.Cells(1).Value & "")).ToArray()
+                                                      villageListed = Field(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Trim(r.Cells(0).Value & "") = village).Select(Function(r) Trim(r.Cells(1).Value & "")).ToArray()
                                                       f.Close()
                                                   End Sub))
         Finally
+            Council = Scope
             For Each table As String In {"p_sal_mali", "p_estekhdam"}
                 Query("delete from " & table & " where code_dy=@p0", other)
             Next
+            Miritor.set_data.DeleteDehyariPay("0", "0", "0", "0", bare)
+            Query("delete from dehyari where code_dy=@p0", bare)
+            SignIn()
         End Try
-        Dim three As DataTable = Query("select noe_estekhdam from p_estekhdam where code_estekhdam=3 and code_dy=@p0", Scope)
         Assert.True(Query("select code_morakhasi from p_av_moarefi_morakhasi where name_karkard=@p0", item).Rows.Count = 1, String.Join(" / ", Shown))
-        Assert.Equal({item & ":" & type, village & ":" & If(three.Rows.Count = 0, "", Trim(three.Rows(0)(0) & ""))}, listed)
+        Assert.Equal({type}, listed)
+        Assert.Equal({""}, villageListed)
     End Sub
 
     ' "معرفی شهرها": a country saved on the first tab and opened there (double click) lists on the
