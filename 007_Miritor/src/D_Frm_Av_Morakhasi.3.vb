@@ -69,8 +69,8 @@ Partial Public Class D_Frm_Av_Morakhasi
 
     ''' <summary>
     ''' p_av_moarefi_morakhasi_show (and morakhasie_motabar_avaldore) give a leave type (written without a
-    ''' council's codes) once for each council that holds its work-time item, with that council's
-    ''' values: readers take, through InCouncil, the council in session.
+    ''' council's codes) once for each council that has its employment type or holds its work-time item,
+    ''' with that council's values: readers take, through InCouncil, the council in session.
     ''' </summary>
     Friend Const InCouncil As String = " code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
 
