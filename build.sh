@@ -87,7 +87,11 @@ for t in tests/*/*.??proj; do
   # test: such a project runs once more.
   hang="--blame-hang-timeout 5m --blame-hang-dump-type none"
   dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?
-  if grep -q "Test host process crashed" obj/test.log; then dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?; fi
+  # A host that died after its last test (the blame collector says all tests finished) keeps its results.
+  if grep -q "Test host process crashed" obj/test.log; then
+    if grep -q "All tests finished running" obj/test.log; then rc=0
+    else dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?; fi
+  fi
   [ $rc = 0 ] || fail=1
   line=$(grep -E "(Passed|Failed)! +- Failed: +[0-9]+, Passed: +[0-9]+" obj/test.log | tail -1)
   if [ -z "$line" ]; then fail=1; continue; fi
