@@ -27,7 +27,7 @@ Public Class D_Frm_Av_Morakhasi_AvalDore
         DataGridView1.SetBounds(10, 40, 740, 410)
         DataGridView1.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         For Each c As String() In New String()() {New String() {"code_p", "کد پرسنلی"}, New String() {"name", "نام"}, New String() {"name_morakhasi", "مرخصی (F1)"}, _
-                New String() {"rooz", "روز"}, New String() {"saat", "ساعت"}, New String() {"dagige", "دقیقه"}, New String() {"code_morakhasi", "کد مرخصی"}, New String() {"megyas", "مقیاس"}}
+                New String() {"rooz", "روز"}, New String() {"saat", "ساعت"}, New String() {"dagige", "دقیقه"}, New String() {"code_morakhasi", "کد مرخصی"}, New String() {"mabna", "مبنا"}}
             DataGridView1.Columns.Add(c(0), c(1))
         Next
         DataGridView1.Columns(1).ReadOnly = True
@@ -58,7 +58,7 @@ Public Class D_Frm_Av_Morakhasi_AvalDore
         Dim dt As New DataTable
         Dim da As New SqlDataAdapter(Cmd("select a.code_p, (select top 1 name_p + ' ' + family_p from p_etlate_persnel p where p.code_p=a.code_p and p.code_a=a.code_a and p.code_sh=a.code_sh and p.code_b=a.code_b and p.code_da=a.code_da and p.code_dy=a.code_dy) as name, " & _
             "(select top 1 name_karkard from p_av_moarefi_morakhasi_show m where m.code_morakhasi=a.code_morakhasi) as name_morakhasi, a.rooz, a.saat, a.dagige, a.code_morakhasi, " & _
-            "(select top 1 megyas from p_av_moarefi_morakhasi_show m where m.code_morakhasi=a.code_morakhasi) as megyas from p_av_morakhasie_avale_dore a where" & Scope & " order by a.code_p"))
+            "(select top 1 mabna from p_av_moarefi_morakhasi_show m where m.code_morakhasi=a.code_morakhasi and m.code_a=@code_a and m.code_sh=@code_sh and m.code_b=@code_b and m.code_da=@code_da and m.code_dy=@code_dy) as mabna from p_av_morakhasie_avale_dore a where" & Scope & " order by a.code_p"))
         Try
             da.Fill(dt)
         Catch ex As Exception

@@ -44,7 +44,8 @@ Partial Public Class PayrollTests
     ' "مجوز مرخصی": the leave picker (F1 on the leave box, after the code of a person under a decree
     ' of a new employment type) lists the leave types of that type whose properties are in force this month, each with the
     ' mabna of its work-time item (روز), and picks one. The unpaid leave a paid one falls back on is
-    ' picked in "معرفی مرخصی" from the unpaid leave types of that mabna.
+    ' picked in "معرفی مرخصی" from the unpaid leave types of that mabna, and "اول دوره مرخصی" saves
+    ' a person's opening balance of the picked leave and lists it again with its mabna.
     <Fact>
     Public Sub LeavePermitPicksALeaveTypeInForce()
         Dim suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -52,7 +53,7 @@ Partial Public Class PayrollTests
         Dim unpaid As String = "بی حقوق " & suffix, earned As String = "استحقاقی " & suffix
         Dim ours As String() = {earned, unpaid}
         Dim fallbacks As String() = Nothing, offered As String() = Nothing
-        Dim picked As String = Nothing
+        Dim picked As String = Nothing, opening As String() = Nothing
         Dim typeCode As Func(Of Integer) = Function() type
         Session()
         Payroll(EmploymentType(typeName),
@@ -90,10 +91,33 @@ Partial Public Class PayrollTests
                 Window(Of D_Frm_Av_Morakhasi_Mojavez)(Sub(f)
                                                           picked = Trim(Field(Of Control)(f, "TextBoxX5").Text)
                                                           f.Close()
-                                                      End Sub))
+                                                      End Sub),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اولدورهمرخصیToolStripMenuItem")),
+                Window(Of D_Frm_Av_Morakhasi_AvalDore)(Sub(f)
+                                                           Field(Of Control)(f, "code_estekhdam").Text = CStr(type)
+                                                           Press(f, "code_estekhdam", Keys.Enter)
+                                                           Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                           grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(0)
+                                                           grid.BeginEdit(True)
+                                                           grid.EditingControl.Text = staff
+                                                           grid.EndEdit()
+                                                           grid.CurrentCell = grid.Rows(0).Cells(2)
+                                                           Press(f, "DataGridView1", Keys.F1)
+                                                       End Sub),
+                Window(Of F1_Frm_morakhasiha)(Sub(picker) Pick(picker, earned)),
+                Window(Of D_Frm_Av_Morakhasi_AvalDore)(Sub(f)
+                                                           Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                           TypeInto(grid, staff, 3, "5")
+                                                           Click(f, "SaveButton")
+                                                           Press(f, "code_estekhdam", Keys.Enter)
+                                                           opening = Listed(f).Where(Function(r) r(0) = staff).Select(Function(r) r(2) & ":" & r(3) & ":" & r(7)).ToArray()
+                                                           f.Close()
+                                                       End Sub))
         Assert.Equal({unpaid}, fallbacks)
         Assert.Equal({earned & ":روز", unpaid & ":روز"}.OrderBy(Function(s) s).ToArray(), offered)
         Assert.Equal(earned, picked)
+        ' "اول دوره مرخصی": the opening balance saved and listed again keeps the leave's mabna.
+        Assert.Equal({earned & ":5:روز"}, opening)
     End Sub
 
     ' The trimmed cells of each row of a picker's grid.
