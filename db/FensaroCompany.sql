@@ -7345,8 +7345,16 @@ GO
 
 -- The register of cheques received (Form_Kh_Daftar_As_Daryaftani): one line per cheque of a receipt
 -- (daryaft2, with the accounts, parties and bank its filter narrows by), its state (vaziat), bank and
--- dates; its branch (shobe_show) and deposit account (nagde_vagozari_bank_max) as daryaft_show_kol; date_d, the date its latest stage is filtered on, is the date it was received; the income
--- account of its first share (daryaft_daramad) and the receipt's income party (daryaft1), as daryaft_show.
+-- dates; its branch (shobe_show) and deposit account (nagde_vagozari_bank_max) as daryaft_show_kol; date_d, the
+-- date it was received (the receipt's date, as daryaft_show_kol gives it); datetavafogi its latest agreed date
+-- (daryaft2tarikhtagir_show_max, none where no date was agreed), mablag_chek_daramad the cheque's amount
+-- (as its print takes it). The income account of its first share (daryaft_daramad, code_*_d with its code
+-- and name) and the receipt's income party (daryaft1), as daryaft_show; the bank account of the deposit
+-- line that holds it (code_*_b, code_h_bank, and the cheque's amount there); the debit and credit accounts
+-- and parties its receipt booked (daryaft2's h_a and t_a sets as code_*_bad / code_*_bas, named as
+-- daryaft_show_kol names them); and each stage with its document, date, voucher and voucher date (sanad1):
+-- _d the receipt (daryaft1), _n_v the cashing or deposit line it stands on (IdNagde), _v_b the collection
+-- or bounce of that deposit (vosol_bargashti2), _o its latest return or legal action (odat_chek_dayafti2).
 CREATE VIEW [dbo].[daftar_asnad_daryaftani_show_max_bank] AS
 SELECT d.*,
        (SELECT TOP (1) n.name_h_bank FROM dbo.nagde_vagozari_bank_max AS n WHERE n.id_r = d.IdNagde AND n.id = d.id AND n.salmali = d.salmali AND n.code_a = d.code_a AND n.code_sh = d.code_sh
@@ -7354,16 +7362,57 @@ SELECT d.*,
        (SELECT TOP (1) z.name_m FROM dbo.zirgroh_vabaste AS z WHERE z.code_groh = d.code_gv_h_a AND z.code_m = d.code_zv_h_a AND z.salmali = d.salmali AND z.code_a = d.code_a AND z.code_sh = d.code_sh
            AND z.code_b = d.code_b AND z.code_da = d.code_da AND z.code_dy = d.code_dy) AS name_vabste_hesabentazami,
        (SELECT TOP (1) s.name_b + N' - ' + s.name FROM dbo.shobe_show AS s WHERE s.code = d.code_bank_shobe AND s.code_a = d.code_a AND s.code_sha = d.code_sh AND s.code_ba = d.code_b
-           AND s.code_da = d.code_da AND s.code_dy = d.code_dy) AS name_bank_shobe, d.date_chek AS date_chek_asli, d.date_daryaft AS date_d,
-       (SELECT TOP (1) x.[code_g_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_g_daramad_r],
-       (SELECT TOP (1) x.[code_k_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_k_daramad_r],
-       (SELECT TOP (1) x.[code_m_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_m_daramad_r],
-       (SELECT TOP (1) x.[code_t_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t_daramad_r],
-       (SELECT TOP (1) x.[code_t2_daramad] FROM dbo.[daryaft_daramad] AS x WHERE x.[id] = d.[id] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_t2_daramad_r],
+           AND s.code_da = d.code_da AND s.code_dy = d.code_dy) AS name_bank_shobe, d.date_chek AS date_chek_asli, ISNULL(r.[Date], d.date_daryaft) AS date_d,
+       d.code_g_d AS code_g_daramad_r, d.code_k_d AS code_k_daramad_r, d.code_m_d AS code_m_daramad_r, d.code_t_d AS code_t_daramad_r, d.code_t2_d AS code_t2_daramad_r,
        (SELECT TOP (1) x.[code_gv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_gv_daramad],
-       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_zv_daramad]
-FROM dbo.daryaft2 AS d
-WHERE d.mablag_chek > 0
+       (SELECT TOP (1) x.[code_zv_daramad] FROM dbo.[daryaft1] AS x WHERE x.[code_d] = d.[code_d] AND x.[salmali] = d.[salmali] AND x.[code_a] = d.[code_a] AND x.[code_sh] = d.[code_sh] AND x.[code_b] = d.[code_b] AND x.[code_da] = d.[code_da] AND x.[code_dy] = d.[code_dy]) AS [code_zv_daramad],
+       (SELECT TOP (1) x.datetavafogi FROM dbo.daryaft2tarikhtagir_show_max AS x WHERE x.id = d.id AND x.code_d = d.code_d AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy ORDER BY x.r DESC) AS datetavafogi,
+       d.mablag_chek AS mablag_chek_daramad,
+       (SELECT TOP (1) x.code_h FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_d AND x.code_k = d.code_k_d AND x.code_m = d.code_m_d AND x.code_t = d.code_t_d AND x.code_t2 = d.code_t2_d
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS code_h_daramad,
+       (SELECT TOP (1) x.name_m FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_d AND x.code_k = d.code_k_d AND x.code_m = d.code_m_d AND x.code_t = d.code_t_d AND x.code_t2 = d.code_t2_d
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS name_h_daramad,
+       (SELECT TOP (1) x.name_m FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_d AND x.code_k = d.code_k_d AND x.code_m = d.code_m_d AND x.code_t = d.code_t_d AND x.code_t2 = d.code_t2_d
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS namedaramad,
+       (SELECT TOP (1) x.code_h FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_b AND x.code_k = d.code_k_b AND x.code_m = d.code_m_b AND x.code_t = d.code_t_b AND x.code_t2 = d.code_t2_b
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS code_h_bank,
+       CASE WHEN d.code_g_b IS NOT NULL THEN d.mablag_chek END AS mablag_chek_bank,
+       d.code_g_h_a AS code_g_bad, d.code_k_h_a AS code_k_bad, d.code_m_h_a AS code_m_bad, d.code_t_h_a AS code_t_bad, d.code_t2_h_a AS code_t2_bad, d.code_gv_h_a AS code_gv_bad, d.code_zv_h_a AS code_zv_bad,
+       d.code_g_t_a AS code_g_bas, d.code_k_t_a AS code_k_bas, d.code_m_t_a AS code_m_bas, d.code_t_t_a AS code_t_bas, d.code_t2_t_a AS code_t2_bas, d.code_gv_t_a AS code_gv_bas, d.code_zv_t_a AS code_zv_bas,
+       (SELECT TOP (1) x.name_m FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_h_a AND x.code_k = d.code_k_h_a AND x.code_m = d.code_m_h_a AND x.code_t = d.code_t_h_a AND x.code_t2 = d.code_t2_h_a
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS name_h_bad,
+       (SELECT TOP (1) x.name_m FROM dbo.zirgroh_vabaste AS x WHERE x.code_groh = d.code_gv_h_a AND x.code_m = d.code_zv_h_a AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS name_v_bad,
+       (SELECT TOP (1) x.name_m FROM dbo.code_hasab AS x WHERE x.code_g = d.code_g_t_a AND x.code_k = d.code_k_t_a AND x.code_m = d.code_m_t_a AND x.code_t = d.code_t_t_a AND x.code_t2 = d.code_t2_t_a
+           AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS name_h_bas,
+       (SELECT TOP (1) x.name_m FROM dbo.zirgroh_vabaste AS x WHERE x.code_groh = d.code_gv_t_a AND x.code_m = d.code_zv_t_a AND x.salmali = d.salmali AND x.code_a = d.code_a AND x.code_sh = d.code_sh AND x.code_b = d.code_b AND x.code_da = d.code_da AND x.code_dy = d.code_dy) AS name_v_bas,
+       r.Sanad AS sanad_d, sd.date_s AS date_s_d,
+       n1.[Date] AS date_n_v, n1.code_s AS sanad_n_v, sn.date_s AS date_s_n_v,
+       b1.[Date] AS date_v_b, b1.code_s AS sanad_v_b, sb.date_s AS date_s_v_b,
+       o1.[Date] AS date_o, o1.code_s AS sanad_o, so.date_s AS date_s_o
+FROM (SELECT c.*,
+              (SELECT TOP (1) n.code FROM dbo.nagde_vagozari_daryafty2 AS n WHERE n.id_chek = c.id AND n.id_r = c.IdNagde AND c.IdNagde > 0 AND n.salmali = c.salmali AND n.code_a = c.code_a AND n.code_sh = c.code_sh AND n.code_b = c.code_b AND n.code_da = c.code_da AND n.code_dy = c.code_dy) AS code_n_v,
+              (SELECT TOP (1) v.code FROM dbo.vosol_bargashti2 AS v WHERE v.id_chek = c.id AND v.IdNagde = c.IdNagde AND c.IdNagde > 0 AND v.salmali = c.salmali AND v.code_a = c.code_a AND v.code_sh = c.code_sh AND v.code_b = c.code_b AND v.code_da = c.code_da AND v.code_dy = c.code_dy ORDER BY v.code DESC) AS code_v_b,
+              (SELECT TOP (1) o.code FROM dbo.odat_chek_dayafti2 AS o WHERE o.id_chek = c.id AND o.salmali = c.salmali AND o.code_a = c.code_a AND o.code_sh = c.code_sh AND o.code_b = c.code_b AND o.code_da = c.code_da AND o.code_dy = c.code_dy ORDER BY o.code DESC) AS code_o,
+              (SELECT TOP (1) x.code_g_daramad FROM dbo.daryaft_daramad AS x WHERE x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_g_d,
+              (SELECT TOP (1) x.code_k_daramad FROM dbo.daryaft_daramad AS x WHERE x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_k_d,
+              (SELECT TOP (1) x.code_m_daramad FROM dbo.daryaft_daramad AS x WHERE x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_m_d,
+              (SELECT TOP (1) x.code_t_daramad FROM dbo.daryaft_daramad AS x WHERE x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_t_d,
+              (SELECT TOP (1) x.code_t2_daramad FROM dbo.daryaft_daramad AS x WHERE x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_t2_d,
+              (SELECT TOP (1) x.code_g_bankr FROM dbo.nagde_vagozari_bank_max AS x WHERE x.id_r = c.IdNagde AND x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_g_b,
+              (SELECT TOP (1) x.code_k_bankr FROM dbo.nagde_vagozari_bank_max AS x WHERE x.id_r = c.IdNagde AND x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_k_b,
+              (SELECT TOP (1) x.code_m_bankr FROM dbo.nagde_vagozari_bank_max AS x WHERE x.id_r = c.IdNagde AND x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_m_b,
+              (SELECT TOP (1) x.code_t_bankr FROM dbo.nagde_vagozari_bank_max AS x WHERE x.id_r = c.IdNagde AND x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_t_b,
+              (SELECT TOP (1) x.code_t2_bankr FROM dbo.nagde_vagozari_bank_max AS x WHERE x.id_r = c.IdNagde AND x.id = c.id AND x.salmali = c.salmali AND x.code_a = c.code_a AND x.code_sh = c.code_sh AND x.code_b = c.code_b AND x.code_da = c.code_da AND x.code_dy = c.code_dy) AS code_t2_b
+      FROM dbo.daryaft2 AS c
+      WHERE c.mablag_chek > 0) AS d
+     LEFT OUTER JOIN dbo.daryaft1 AS r ON r.code_d = d.code_d AND r.salmali = d.salmali AND r.code_a = d.code_a AND r.code_sh = d.code_sh AND r.code_b = d.code_b AND r.code_da = d.code_da AND r.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.sanad1 AS sd ON sd.code_s = r.Sanad AND sd.salmali = d.salmali AND sd.code_a = d.code_a AND sd.code_sh = d.code_sh AND sd.code_b = d.code_b AND sd.code_da = d.code_da AND sd.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.nagde_vagozari_daryafty1 AS n1 ON n1.code = d.code_n_v AND n1.salmali = d.salmali AND n1.code_a = d.code_a AND n1.code_sh = d.code_sh AND n1.code_b = d.code_b AND n1.code_da = d.code_da AND n1.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.sanad1 AS sn ON sn.code_s = n1.code_s AND sn.salmali = d.salmali AND sn.code_a = d.code_a AND sn.code_sh = d.code_sh AND sn.code_b = d.code_b AND sn.code_da = d.code_da AND sn.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.vosol_bargashti1 AS b1 ON b1.code = d.code_v_b AND b1.salmali = d.salmali AND b1.code_a = d.code_a AND b1.code_sh = d.code_sh AND b1.code_b = d.code_b AND b1.code_da = d.code_da AND b1.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.sanad1 AS sb ON sb.code_s = b1.code_s AND sb.salmali = d.salmali AND sb.code_a = d.code_a AND sb.code_sh = d.code_sh AND sb.code_b = d.code_b AND sb.code_da = d.code_da AND sb.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.odat_chek_dayafti1 AS o1 ON o1.code = d.code_o AND o1.salmali = d.salmali AND o1.code_a = d.code_a AND o1.code_sh = d.code_sh AND o1.code_b = d.code_b AND o1.code_da = d.code_da AND o1.code_dy = d.code_dy
+     LEFT OUTER JOIN dbo.sanad1 AS so ON so.code_s = o1.code_s AND so.salmali = d.salmali AND so.code_a = d.code_a AND so.code_sh = d.code_sh AND so.code_b = d.code_b AND so.code_da = d.code_da AND so.code_dy = d.code_dy
 GO
 
 CREATE VIEW [dbo].[tafsili_hasab2_a] AS

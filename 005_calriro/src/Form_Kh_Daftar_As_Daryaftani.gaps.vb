@@ -76,7 +76,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
         Next
         Dim names As New List(Of String)({"id", "r", "vaziat_farsi", "noe_chekA", "mablag_chek", "sh_chek", "date_chek", "sh_jari", "name_bank_shobe", "name_h_bank", "name_h_daramad", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
         names.AddRange(Tail())
-        names.AddRange({"sanad", "r", "namedaramad"})
+        names.AddRange({"saheb_chek", "r", "namedaramad"})
         Bind(DataGridView1, dt, names)
     End Sub
 
@@ -91,7 +91,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
         Next
         Dim names As New List(Of String)({"id", "r", "vaziat_farsi", "noe_chekA", "mablag_chek", "sh_chek", "date_chek", "datetavafogi", "sh_jari", "name_bank_shobe", "code_h_daramad", "mablag_chek_daramad", "code_h_bank", "mablag_chek_bank", "name_h_bad", "name_v_bad", "name_h_bas", "name_v_bas", "shomare_parvand"})
         names.AddRange(Tail())
-        names.AddRange({"sanad", "vaziat", "r", "code_d", "namedaramad"})
+        names.AddRange({"saheb_chek", "vaziat", "r", "code_d", "namedaramad"})
         Bind(DataGridView11, dt, names)
     End Sub
 

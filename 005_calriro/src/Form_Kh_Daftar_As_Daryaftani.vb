@@ -117,7 +117,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
     End Sub
 
 
-    Private Sub DataGridView1_1_CellEnter(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView1_1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         enter_moshkhat1()
 
     End Sub

@@ -885,6 +885,81 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' The register (دفتر اسناد دریافتنی) with a cheque deposited at bank 111002001 (123456) and one still at
+    ' the cashbox (123457), listed again ("حذف فیلتر"): its filter (F3) by agreed date keeps neither, as
+    ' no date was agreed for them; by income amount (100,000 to 400,000) it lists both, on the first tab
+    ' and, all states chosen, on the second, each with its income account, its bank account (the
+    ' deposited one), the debit and credit accounts and party its receipt booked, and its receipt and
+    ' deposit stages (document, date, voucher, voucher date). The boxes under the first tab's grid
+    ' name the accounts of the line entered.
+    <Fact>
+    Public Sub ReceivedChequesRegisterShowsAccountsAndStagesUnderItsFilters()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim seen = ReceivedCheque(w, y, parties:={1})
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim agreed As Integer = -1, boxes As String = Nothing, listed As List(Of String()) = Nothing, detailed As List(Of String()) = Nothing
+                Dim amounts As Action(Of Form) = Sub(flt)
+                                                     TypeIn(flt, "t58", "100000")
+                                                     TypeIn(flt, "t59", "400000")
+                                                     Press(flt, "ToolStripButton1")
+                                                 End Sub
+                seen.AddRange(ClickThrough(w.Item("ButtonItem24"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        Press(f, "ToolStripButton1")
+                        Key(f, Keys.F3)
+                        agreed = Rows(g).Count
+                        Key(f, Keys.F3)
+                        listed = Rows(g).OrderBy(Function(r) r(5)).ToList()
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(5).Value & "") = "123456").Cells(5)
+                        boxes = String.Join("|", {"ListBox3", "ListBox7", "ListBox1", "ListBox2", "ListBox6"}.Select(Function(n) Ctl(Of Control)(f, n).Text.Trim()))
+                        CallByName(Ctl(Of Control)(f, "TabControl1"), "SelectedTab", CallType.Let, Member(f, "TabItem2"))
+                        Ctl(Of ComboBox)(f, "c1").SelectedIndex = 0
+                        Key(f, Keys.F3)
+                        detailed = Rows(Ctl(Of DataGridView)(f, "DataGridView11")).OrderBy(Function(r) r(5)).ToList()
+                    End Sub,
+                    Sub(flt)
+                        TypeIn(flt, "t60", ThisShamsiYear & "/01/01")
+                        TypeIn(flt, "t61", (ThisShamsiYear + 1) & "/12/29")
+                        Press(flt, "ToolStripButton1")
+                    End Sub,
+                    amounts, amounts))
+                Assert.True(agreed = 0 AndAlso listed.Count = 2, agreed & " / " & String.Join(" / ", seen))
+                Dim receipt = Query("select code_d, sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray()
+                Dim deposit = Query("select code, code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray()
+                Dim today As String = set_data.date_roze
+                Dim received = {receipt(0), today, receipt(1), today}
+                Dim deposited = {deposit(0), today, deposit(1), today}
+                Dim income As String = "اجاره", debit As String = "اسناد دریافتنی نزد صندوق|احمدی|طرف اسناد دریافتنی نزد صندوق|"
+                Assert.Equal(String.Join("|", {"نزد بانک", "400000", "123456", "بانک ملی", income, debit}.Concat(received).Concat(deposited)),
+                             String.Join("|", {2, 4, 5, 9, 10, 11, 12, 13, 14, 16, 17, 18, 19, 20, 21, 22, 23}.Select(Function(c) listed(0)(c))))
+                Assert.Equal(String.Join("|", {"نزد صندوق", "100000", "123457", "", income, debit}.Concat(received).Concat({"", "", "", ""})),
+                             String.Join("|", {2, 4, 5, 9, 10, 11, 12, 13, 14, 16, 17, 18, 19, 20, 21, 22, 23}.Select(Function(c) listed(1)(c))))
+                Assert.Equal(income & "|بانک ملی|اسناد دریافتنی نزد صندوق|احمدی|طرف اسناد دریافتنی نزد صندوق", boxes)
+                Dim gd As String = modPublic.CodeGDaramad & "01002"
+                Assert.Equal({String.Join("|", {"123456", "", gd, "400000", "111002001", debit}.Concat(received).Concat(deposited)),
+                              String.Join("|", {"123457", "", gd, "100000", "", debit}.Concat(received).Concat({"", "", "", ""}))},
+                             detailed.Select(Function(r) String.Join("|", {5, 7, 10, 11, 12, 14, 15, 16, 17, 19, 20, 21, 22, 23, 24, 25, 26}.Select(Function(c) r(c)))).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' The cheque numbers the register's print (Form_gozaresh's viewer) holds, in order.
     Private Function PrintedCheques(g As Form) As String
         Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
