@@ -37,7 +37,7 @@ Public Class D_Frm_Av_Morakhasi_AvalDore
         Controls.AddRange(New Control() {Label1, code_estekhdam, SaveButton, DataGridView1})
     End Sub
 
-    Private Function Cmd(ByVal sql As String) As SqlCommand
+    Friend Function Cmd(ByVal sql As String) As SqlCommand
         Dim c As New SqlCommand(sql, ClsFunction.setcon())
         c.Parameters.AddWithValue("@salmali", id_salmali)
         c.Parameters.AddWithValue("@code_estekhdam", Val(code_estekhdam.Text).ToString)
