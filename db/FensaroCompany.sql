@@ -6608,9 +6608,18 @@ SELECT b.*,
 FROM dbo.[daryaft1] AS b
 GO
 
+-- One row per received cheque's line (daryaft2, on its keys) with its current agreed date: the line's
+-- latest change (daryaft2tarikhtagir, highest r), or, for a line whose date was never changed, its own
+-- due date (date_chek) as datetavafogi, with no change's r_d, r, datetagir or tozihat.
 CREATE VIEW [dbo].[daryaft2tarikhtagir_show_max] AS
-SELECT b.*
-FROM dbo.[daryaft2tarikhtagir] AS b
+SELECT d.[id], d.[salmali], d.[code_d], t.[r_d], t.[r], t.[datetagir],
+       CASE WHEN t.[n] IS NULL THEN d.[date_chek] ELSE t.[datetavafogi] END AS [datetavafogi], t.[tozihat],
+       d.[code_a], d.[code_sh], d.[code_b], d.[code_da], d.[code_dy]
+FROM dbo.[daryaft2] AS d
+LEFT JOIN (SELECT x.*, ROW_NUMBER() OVER (PARTITION BY x.[id], x.[salmali], x.[code_d], x.[code_a], x.[code_sh], x.[code_b], x.[code_da], x.[code_dy] ORDER BY x.[r] DESC) AS [n]
+           FROM dbo.[daryaft2tarikhtagir] AS x) AS t
+       ON t.[n] = 1 AND t.[id] = d.[id] AND t.[salmali] = d.[salmali] AND t.[code_d] = d.[code_d] AND t.[code_a] = d.[code_a]
+      AND t.[code_sh] = d.[code_sh] AND t.[code_b] = d.[code_b] AND t.[code_da] = d.[code_da] AND t.[code_dy] = d.[code_dy]
 GO
 
 -- The received cheques with what their grid shows: the bank (shobe, bank), the accounts' codes and
@@ -7347,7 +7356,7 @@ GO
 -- (daryaft2, with the accounts, parties and bank its filter narrows by), its state (vaziat), bank and
 -- dates; its branch (shobe_show) and deposit account (nagde_vagozari_bank_max) as daryaft_show_kol; date_d, the
 -- date it was received (the receipt's date, as daryaft_show_kol gives it); datetavafogi its latest agreed date
--- (daryaft2tarikhtagir_show_max, none where no date was agreed), mablag_chek_daramad the cheque's amount
+-- (daryaft2tarikhtagir_show_max, its due date where none was agreed), mablag_chek_daramad the cheque's amount
 -- (as its print takes it). The income account of its first share (daryaft_daramad, code_*_d with its code
 -- and name) and the receipt's income party (daryaft1), as daryaft_show; the bank account of the deposit
 -- line that holds it (code_*_b, code_h_bank, and the cheque's amount there); the debit and credit accounts

@@ -217,6 +217,58 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' A received cheque due in three days, the settings window's due-cheques reminder days set to 10
+    ' ("اعلام سررسید چکها"), is deposited at bank 111002001 through "نقد و واگذاری" and the deposit's
+    ' slip printed ("چاپ مستقیم"): the slip holds the cheque with its due date, and the due-cheques
+    ' reminder ("گزارش سررسید چکها") lists it.
+    <Fact>
+    Public Sub ChequeDueWithinTheDaysIsRemindedAndPrintedOnItsDepositSlip()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim pc As New Globalization.PersianCalendar, day As Date = Date.Now.AddDays(3)
+                Dim due As String = pc.GetYear(day) & "/" & pc.GetMonth(day).ToString("00") & "/" & pc.GetDayOfMonth(day).ToString("00")
+                Dim seen = ReceivedCheque(w, y, due)
+                seen.AddRange(ClickThrough(w.Item("تعToolStripMenuItem"),
+                    Sub(t)
+                        CallByName(Ctl(Of Control)(t, "TabControl1"), "SelectedTab", CallType.Let, Member(t, "TabItem5"))
+                        TypeIn(t, "TextBox9", "10")
+                    End Sub))
+                Dim folder As String = Path.Combine(Environment.CurrentDirectory, "print")
+                Dim slips = Function() If(Directory.Exists(folder), Directory.GetFiles(folder, "nagde_chek-*.html"), New String() {})
+                Dim before = slips()
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r2").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(2).Value & "") = "123456").Cells(8)
+                        Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                        Press(f, "SaveToolStripButton")
+                        Press(f, "PrintToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim printed = slips().Except(before).ToArray()
+                Assert.True(printed.Length = 1, String.Join(" / ", seen))
+                Dim html As String = File.ReadAllText(printed(0))
+                File.Delete(printed(0))
+                Dim cells = Function(row As String, tag As String) Text.RegularExpressions.Regex.Matches(row, "<" & tag & ">(.*?)</" & tag & ">").Cast(Of Text.RegularExpressions.Match).Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value).Trim()).ToList()
+                Dim heads = cells(html, "th")
+                Dim lines = Text.RegularExpressions.Regex.Matches(html, "<tr><td>.*?</tr>").Cast(Of Text.RegularExpressions.Match).Select(Function(m) cells(m.Value, "td")).ToList()
+                Assert.Equal({"123456|" & due & "|400000"}, lines.Select(Function(l) l(heads.IndexOf("sh_chek")) & "|" & l(heads.IndexOf("date_chek")) & "|" & Val(l(heads.IndexOf("mablag_chek")))).ToArray())
+                Dim reminded As List(Of String()) = Nothing
+                seen.AddRange(ClickThrough(w.Item("ButtonItem28"), Sub(f) reminded = Rows(Ctl(Of DataGridView)(f, "DataGridView1"))))
+                Assert.True(reminded IsNot Nothing, String.Join(" / ", seen))
+                Assert.Equal({due & "|123456|400000"}, reminded.Select(Function(r) r(2) & "|" & r(3) & "|" & Val(r(4).Replace(",", ""))).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' Cashing (نقد) takes the cheques due by today: the one ticked leaves the cashbox and is cashed; the
     ' voucher debits the bank, credits its income and reverses its cashbox pair with its related party.
     <Fact>
@@ -886,12 +938,12 @@ Public Class TreasuryTests
     End Sub
 
     ' The register (دفتر اسناد دریافتنی) with a cheque deposited at bank 111002001 (123456) and one still at
-    ' the cashbox (123457), listed again ("حذف فیلتر"): its filter (F3) by agreed date keeps neither, as
-    ' no date was agreed for them; by income amount (100,000 to 400,000) it lists both, on the first tab
-    ' and, all states chosen, on the second, each with its income account, its bank account (the
-    ' deposited one), the debit and credit accounts and party its receipt booked, and its receipt and
-    ' deposit stages (document, date, voucher, voucher date). The boxes under the first tab's grid
-    ' name the accounts of the line entered.
+    ' the cashbox (123457), listed again ("حذف فیلتر"): its filter (F3) by agreed date keeps both, as their
+    ' agreed date, none changed, is their due date; by income amount (100,000 to 400,000) it lists both, on
+    ' the first tab and, all states chosen, on the second (with that agreed date), each with its income
+    ' account, its bank account (the deposited one), the debit and credit accounts and party its receipt
+    ' booked, and its receipt and deposit stages (document, date, voucher, voucher date). The boxes under
+    ' the first tab's grid name the accounts of the line entered.
     <Fact>
     Public Sub ReceivedChequesRegisterShowsAccountsAndStagesUnderItsFilters()
         set_narmafzar.system_daryaft = True
@@ -938,7 +990,7 @@ Public Class TreasuryTests
                         Press(flt, "ToolStripButton1")
                     End Sub,
                     amounts, amounts))
-                Assert.True(agreed = 0 AndAlso listed.Count = 2, agreed & " / " & String.Join(" / ", seen))
+                Assert.True(agreed = 2 AndAlso listed.Count = 2, agreed & " / " & String.Join(" / ", seen))
                 Dim receipt = Query("select code_d, sanad from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray()
                 Dim deposit = Query("select code, code_s from nagde_vagozari_daryafty1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray()
                 Dim today As String = set_data.date_roze
@@ -950,9 +1002,9 @@ Public Class TreasuryTests
                 Assert.Equal(String.Join("|", {"نزد صندوق", "100000", "123457", "", income, debit}.Concat(received).Concat({"", "", "", ""})),
                              String.Join("|", {2, 4, 5, 9, 10, 11, 12, 13, 14, 16, 17, 18, 19, 20, 21, 22, 23}.Select(Function(c) listed(1)(c))))
                 Assert.Equal(income & "|بانک ملی|اسناد دریافتنی نزد صندوق|احمدی|طرف اسناد دریافتنی نزد صندوق", boxes)
-                Dim gd As String = modPublic.CodeGDaramad & "01002"
-                Assert.Equal({String.Join("|", {"123456", "", gd, "400000", "111002001", debit}.Concat(received).Concat(deposited)),
-                              String.Join("|", {"123457", "", gd, "100000", "", debit}.Concat(received).Concat({"", "", "", ""}))},
+                Dim gd As String = modPublic.CodeGDaramad & "01002", due As String = (ThisShamsiYear + 1) & "/01/15"
+                Assert.Equal({String.Join("|", {"123456", due, gd, "400000", "111002001", debit}.Concat(received).Concat(deposited)),
+                              String.Join("|", {"123457", due, gd, "100000", "", debit}.Concat(received).Concat({"", "", "", ""}))},
                              detailed.Select(Function(r) String.Join("|", {5, 7, 10, 11, 12, 14, 15, 16, 17, 19, 20, 21, 22, 23, 24, 25, 26}.Select(Function(c) r(c)))).ToArray())
             End Using
         Finally
