@@ -81,7 +81,8 @@ namespace Bravara
                     // The update matches on Noe=16 together with Id and code_dy, so a record of
                     // the other type with the same Id is never changed. Noe, Avarez and code_dy
                     // are not in the set list and stay as first inserted.
-                    cmd.CommandText = @"update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=16 and Id = '" + ClsFunction.Val(TId16.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    cmd.CommandText = @"update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=16 and Id = @Id and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    cmd.Parameters.AddWithValue("Id", TId16.Text.Trim());
                
                }
                 // The parameters below are shared by both commands. Fields that this type does not
@@ -127,7 +128,7 @@ namespace Bravara
                 try
                 {
                     // ExecuteNonQuery needs Fensaro.set_data.con to be open already, because
-                    // nothing here opens it. With the empty catch, a failed save shows no message,
+                    // nothing here opens it. A failed save shows its error message,
                     // and Sharh_Save_Delete, the dgcount reset and Reset1 are all skipped, so the
                     // form keeps its data.
                     cmd.ExecuteNonQuery();
@@ -137,7 +138,10 @@ namespace Bravara
                     dgcount = 1;
                     Reset1();
                 }
-                catch { }
+                catch (Exception ex)
+                {
+                    FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                }
             
         }
         }
@@ -185,9 +189,8 @@ namespace Bravara
                 SqlCommand cmd = new SqlCommand();
                 cmd.Connection = Fensaro.set_data.con;
                 // id is shared by the header and its detail rows. On insert it comes from MaxId.
-                // On update it is the numeric value of TId17 turned back into text, so that the
-                // delete and the detail inserts use the same key the update's where clause
-                // matches.
+                // On update it is the text of TId17, so that the delete and the detail inserts
+                // use the same key the update's where clause matches.
                 string id = "";
                 if (TId17.Enabled)
                 {
@@ -201,11 +204,9 @@ namespace Bravara
                 }
                 if (TId17.Enabled == false)
                 {
-                    // Val followed by ToString drops formatting such as leading zeros, so this
-                    // text can differ from TId17.Text. It is the form the update's where clause
-                    // uses.
-                    id = ClsFunction.Val(TId17.Text.Trim()).ToString();
-                    cmd.CommandText = @"update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT ,Shart_T=@Shart_T  where Noe=17 and Id = '" + ClsFunction.Val(TId17.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    id = TId17.Text.Trim();
+                    cmd.CommandText = @"update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT ,Shart_T=@Shart_T  where Noe=17 and Id = @Id and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    cmd.Parameters.AddWithValue("Id", id);
                 }
                 // CodeKhanevar is set to 17 here, while Save16 passes CodeKhanevar16. Co1_2 and
                 // TMasahatK are 0 for this type.
@@ -255,16 +256,20 @@ namespace Bravara
                    
                     dgcount = 1;
                 }
-                catch { }
+                catch (Exception ex)
+                {
+                    FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    return;
+                }
 
-                // Runs after the header save whether or not that save succeeded, because the empty
-                // catch above swallows any failure. It deletes every detail row for this Id and
+                // Runs only after the header save succeeds, because a failure in the catch
+                // above shows its message and returns. It deletes every detail row for this Id and
                 // code_dy, so the grid below becomes the complete set of details. A row already
                 // saved but missing from the grid is lost.
                 ClsFunction.FunQry(false, " delete  from  Table_AR_MohasebeFardiParvaneD  where    Id = '" + id + "' and  code_dy='" + ClsFunction.code_dy + "'  ");
-                // Each grid row is inserted on its own with no transaction. The empty catch lets
-                // the loop go on after a failed row, so the table can end up holding only some of
-                // the rows.
+                // Each grid row is inserted on its own with no transaction. A failed row shows its
+                // error and returns before Reset1, so the form keeps its data and can be saved
+                // again.
                 for (int i = 0; i <= dataGridView4.Rows.Count - 1; i++)
                 {
                     string Mohiyon = "0";
@@ -280,23 +285,26 @@ namespace Bravara
                     // "2". The numbering is rebuilt on every save, so it never keeps gaps left by
                     // earlier deletes.
                     cmdDetail.Parameters.AddWithValue("R", (i + 1).ToString());
-                    // Cells 1, 2, 4 and 5 are read through Value.ToString(), so a null cell throws
-                    // here, outside the try, and stops the loop along with the Reset1 call after
-                    // it.
-                    cmdDetail.Parameters.AddWithValue("Mohitbon", dataGridView4.Rows[i].Cells[1].Value.ToString().Trim());
-                    cmdDetail.Parameters.AddWithValue("Tedad", ClsFunction.Val(dataGridView4.Rows[i].Cells[2].Value.ToString().Trim()));
+                    // Cells 1, 2, 4 and 5 are read through Convert.ToString, so a null cell is
+                    // read as empty text.
+                    cmdDetail.Parameters.AddWithValue("Mohitbon", Convert.ToString(dataGridView4.Rows[i].Cells[1].Value).Trim());
+                    cmdDetail.Parameters.AddWithValue("Tedad", ClsFunction.Val(Convert.ToString(dataGridView4.Rows[i].Cells[2].Value).Trim()));
                     cmdDetail.Parameters.AddWithValue("BedoneMojavez", Mohiyon);
-                    cmdDetail.Parameters.AddWithValue("MabAvarez", ClsFunction.Val(dataGridView4.Rows[i].Cells[4].Value.ToString().Trim()));
-                    cmdDetail.Parameters.AddWithValue("MabJarime", ClsFunction.Val(dataGridView4.Rows[i].Cells[5].Value.ToString().Trim()));
+                    cmdDetail.Parameters.AddWithValue("MabAvarez", ClsFunction.Val(Convert.ToString(dataGridView4.Rows[i].Cells[4].Value).Trim()));
+                    cmdDetail.Parameters.AddWithValue("MabJarime", ClsFunction.Val(Convert.ToString(dataGridView4.Rows[i].Cells[5].Value).Trim()));
                     try
                     {
                         cmdDetail.ExecuteNonQuery();
                     }
-                    catch { }
+                    catch (Exception ex)
+                    {
+                        FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        return;
+                    }
                 }
               
                 // Reset1 runs after the detail rows are written, because it clears the form state
-                // they are read from. Unlike in Save16, it runs even when the header save fails.
+                // they are read from. As in Save16, it is skipped when a save fails.
                 Reset1();
             }
         }
