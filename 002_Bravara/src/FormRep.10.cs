@@ -199,7 +199,7 @@ namespace Bravara
             // user when the read runs.
             SqlDataAdapter ada111 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
-                ada111.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                ada111.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 ada111.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             ada111.SelectCommand.Parameters.AddWithValue("@IdKarbar", (object)ClsFunction.IdKarbar ?? "");

@@ -213,14 +213,13 @@ namespace Bravara
             }
             catch { }
 
-            // This read uses the online connection when ParvaneInInternet is set, while the delete
-            // and insert above go through other connections, so the row is only found if those
-            // point at the same database.
+            // This read goes to the database of the delete and insert above, also when
+            // ParvaneInInternet is set.
             SqlDataAdapter ddaTedIm = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
                 ddaTedIm.SelectCommand = new SqlCommand(
                     "select * from Table_ImageBarcode where IdKarbar=@IdKarbar "
-                    , ClsFunction.ConEnternet);
+                    , ClsFunction.con);
             else
                 ddaTedIm.SelectCommand = new SqlCommand(
                    "select * from Table_ImageBarcode where IdKarbar=@IdKarbar "

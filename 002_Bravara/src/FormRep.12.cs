@@ -28,9 +28,9 @@ namespace Bravara
             SqlDataAdapter da8 = new SqlDataAdapter();
             SqlDataAdapter da9=new SqlDataAdapter();
             SqlDataAdapter dae, dad, dat, daf, daim;
-            // ParvaneInInternet chooses which connection the permit tables and the barcode select
-            // use. The signatory lookups always use ClsFunction.con, and the barcode insert always
-            // uses Fensaro.set_data.con.
+            // ParvaneInInternet chooses which connection the permit tables use. The signatory
+            // lookups always use ClsFunction.con, and the barcode insert always uses
+            // Fensaro.set_data.con; in internet mode the barcode select uses that connection too.
             if (ClsFunction.ParvaneInInternet)
                 da.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
@@ -190,7 +190,7 @@ namespace Bravara
             SqlDataAdapter dash = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
                 dash.SelectCommand = new SqlCommand(
-                                                 "select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                                                 "select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", Fensaro.set_data.con);
             else
                 dash.SelectCommand = new SqlCommand(
                 "select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);

@@ -268,7 +268,7 @@ namespace Bravara
 
                 SqlDataAdapter Table_ImageBarcode = new SqlDataAdapter();
                 if (ClsFunction.ParvaneInInternet)
-                    Table_ImageBarcode.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "' ", ClsFunction.ConEnternet);
+                    Table_ImageBarcode.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "' ", ClsFunction.con);
                 else
                     Table_ImageBarcode.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "' ", ClsFunction.con);
                 // The IdKarbar value is placed inside quotes in the SQL text, so a quote character

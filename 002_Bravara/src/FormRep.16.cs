@@ -203,12 +203,11 @@ namespace Bravara
                 }
             }
             catch { }
-            // The image is read back through ConEnternet when ParvaneInInternet is set, but it was
-            // written through Fensaro.set_data.con. The two must reach the same table for the QR
-            // to appear.
+            // The image is read back from the database it was written to through
+            // Fensaro.set_data.con, also when ParvaneInInternet is set.
             SqlDataAdapter Da6666 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
-                Da6666.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                Da6666.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 Da6666.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             Da6666.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar.ToString());

@@ -126,9 +126,9 @@ namespace Bravara
                 }
 
                 // This clears the previous barcode for this user first, so the read-back below
-                // returns only one image per IdKarbar. This delete is sent through FunQry, while
-                // the insert uses Fensaro.set_data.con and the read-back uses con or ConEnternet.
-                // All three must reach the same table.
+                // returns only one image per IdKarbar. This delete is sent through FunQry, the
+                // insert through Fensaro.set_data.con and the read-back through con, all to the
+                // same table.
                 ClsFunction.FunQry(false, "delete from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "'");
 
 
@@ -197,7 +197,7 @@ namespace Bravara
 
                 System.Data.SqlClient.SqlDataAdapter SqlDataAdapter190 = new System.Data.SqlClient.SqlDataAdapter();
                 if (ClsFunction.ParvaneInInternet)
-                    SqlDataAdapter190.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                    SqlDataAdapter190.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 else
                     SqlDataAdapter190.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 SqlDataAdapter190.SelectCommand.Parameters.AddWithValue("@IdKarbar", Convert.ToString(ClsFunction.IdKarbar));

@@ -229,11 +229,10 @@ namespace Bravara
                 catch { }
 
                 System.Data.SqlClient.SqlDataAdapter cmd13 = new System.Data.SqlClient.SqlDataAdapter();
-                // The image is inserted over Fensaro.set_data.con but read back over ConEnternet
-                // when ParvaneInInternet is set. The row is found only if both connections reach
-                // the same database.
+                // The image is inserted over Fensaro.set_data.con and read back from the same
+                // database, also when ParvaneInInternet is set.
                 if (ClsFunction.ParvaneInInternet)
-                    cmd13.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                    cmd13.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 else
                     cmd13.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 cmd13.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);

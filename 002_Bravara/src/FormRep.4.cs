@@ -124,9 +124,8 @@ namespace Bravara
                
 
             SqlCommand Quary2 = new SqlCommand();
-            // The insert goes through Fensaro.set_data.con, while the read-back further down uses
-            // ConEnternet or con depending on ParvaneInInternet. The image is only found again if
-            // those resolve to the same database.
+            // The insert goes through Fensaro.set_data.con, and the read-back further down uses
+            // the same database, whatever ParvaneInInternet says.
             Quary2.Connection = Fensaro.set_data.con;
             Quary2.CommandText = " insert into Table_ImageBarcode  " +
                "(IdKarbar ,imgbarcod)" + "values" +
@@ -183,7 +182,7 @@ namespace Bravara
             catch { }
             SqlDataAdapter da14 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
-                da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             da14.SelectCommand.Parameters.AddWithValue("@IdKarbar", "" + ClsFunction.IdKarbar);

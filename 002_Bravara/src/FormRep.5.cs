@@ -294,9 +294,8 @@ namespace Bravara
             // that could be read back at 369 for another certificate.
             ClsFunction.FunQry(false, "delete from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "'");
             var cmd = new System.Data.SqlClient.SqlCommand();
-            // The insert always goes through set_data.con. The read-back at 360 picks its
-            // connection from ParvaneInInternet, so the barcode is found only when both refer to
-            // the same database.
+            // The insert always goes through set_data.con, and the read-back below reads the same
+            // database.
             cmd.Connection = set_data.con;
             cmd.CommandText = " insert into Table_ImageBarcode  (IdKarbar ,imgbarcod)values (@IdKarbar ,@imgbarcod)   ";
             cmd.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
@@ -412,7 +411,7 @@ namespace Bravara
             if (ClsFunction.ParvaneInInternet)
                 da14.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
-                        "select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                        "select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 da14.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(

@@ -201,13 +201,12 @@ namespace Bravara
             {
                 
             }
-            // Only the row inserted at 144 for the current user can match here. It is read through
-            // ConEnternet or con, depending on ParvaneInInternet, while the insert went through
-            // set_data.con.
+            // Only the row inserted at 144 for the current user can match here. It is read from
+            // the database the insert went to through set_data.con.
             da14 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
                 da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar" +
-                        " ", ClsFunction.ConEnternet);
+                        " ", ClsFunction.con);
             else
                 da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar" +
                      " ", ClsFunction.con);
