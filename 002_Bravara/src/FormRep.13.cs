@@ -140,10 +140,8 @@ namespace Bravara
             ClsFunction.FunQry(false, "delete from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "'");
 
             SqlCommand com = new SqlCommand();
-            // The image row is written through Fensaro.set_data.con, but it is read back through
-            // ClsFunction.ConEnternet or ClsFunction.con depending on ParvaneInInternet. The
-            // report sees the new image only when the read goes to the same database the insert
-            // went to.
+            // The image row is written through Fensaro.set_data.con and read back from the same
+            // database, also when ParvaneInInternet is set.
             com.Connection = Fensaro.set_data.con;
 
             com.CommandText = " insert into Table_ImageBarcode " +
@@ -158,8 +156,8 @@ namespace Bravara
                 // The officials' signatures and the QR image row are loaded only when the permit
                 // is marked sent or the village code does not start with "04"; otherwise the
                 // certificate prints without them. Rows[0] throws if H_Table_Parvane5 has no row
-                // for this permit, and the empty catch below then skips all of this block
-                // silently.
+                // for this permit, and the catch below then shows the error; the certificate is
+                // still shown, without them.
                 if ((Convert.ToBoolean(dst.Tables["H_Table_Parvane5"].Rows[0]["Ersal"])) | ClsFunction.code_dy.Substring(0, 2) != "04")
                 {
                     com.ExecuteNonQuery();
@@ -203,16 +201,16 @@ namespace Bravara
                     da13.Fill(dst, "amzakonadeganMali");
                 }
             }
-            catch
+            catch (Exception ex)
             {
-
+                MessageBox.Show(ex.Message);
             }
 
             // When the draft branch skipped the insert, the delete above has already removed the
             // old row, so this usually fills an empty table and the certificate shows no QR code.
             SqlDataAdapter da14 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
-                da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 da14.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             da14.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
