@@ -86,8 +86,8 @@ namespace Bravara
             DaTable5.SelectCommand.Parameters.AddWithValue("@id", Id);
             // H_Table_Parvane5 is the table whose first row's Ersal flag decides later whether the
             // permit was sent. If this query returns no rows, Rows[0] in the signer block throws
-            // and the catch skips the signers. The same Rows[0] read further down throws outside
-            // any try.
+            // and the catch skips the signers. The same Rows[0] read further down is skipped when
+            // there is no row.
             DaTable5.Fill(ds.Tables["H_Table_Parvane5"]);
             SqlDataAdapter DaTable6 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
@@ -135,9 +135,8 @@ namespace Bravara
             // Otherwise no image row exists for the user, and the draft prints without a QR code.
             ClsFunction.FunQry(false, "delete from Table_ImageBarcode where IdKarbar='" + ClsFunction.IdKarbar + "'");
             SqlCommand InsertComand = new SqlCommand();
-            // The insert uses set_data.con, while da8 reads from ConEnternet when
-            // ParvaneInInternet is set. The image is found only when both point at the same
-            // database.
+            // The insert uses set_data.con, and da8 reads the same database, also when
+            // ParvaneInInternet is set.
             InsertComand.Connection = set_data.con;
             InsertComand.CommandText = " insert into Table_ImageBarcode  (IdKarbar ,imgbarcod)" +
             "values (@IdKarbar ,@imgbarcod)   ";
@@ -264,7 +263,7 @@ namespace Bravara
             // this table stays empty.
             SqlDataAdapter da8 = new SqlDataAdapter();
             if (ClsFunction.ParvaneInInternet)
-                da8.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                da8.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             else
                 da8.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
             da8.SelectCommand.Parameters.AddWithValue("@IdKarbar", (object)ClsFunction.IdKarbar ?? "");
@@ -312,9 +311,9 @@ namespace Bravara
             }
             // The exact inverse of the condition that loaded the signers and barcode. Only unsent
             // permits with the "04" prefix get the draft title, so a draft never shows officials
-            // or a QR code. Here & is non-short-circuit, and Rows[0] throws when Parvane5 returned
-            // no row.
-            if (!Convert.ToBoolean(ds.Tables["H_Table_Parvane5"].Rows[0]["Ersal"]) & ClsFunction.code_dy.Substring(0, 2) == "04")
+            // or a QR code. Here & is non-short-circuit, and the title is left as is when Parvane5
+            // returned no row.
+            if (ds.Tables["H_Table_Parvane5"].Rows.Count > 0 && !Convert.ToBoolean(ds.Tables["H_Table_Parvane5"].Rows[0]["Ersal"]) & ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 // Text2 must exist in the report layout as a TextObject. Otherwise txt1 is null
                 // and setting Text throws.
