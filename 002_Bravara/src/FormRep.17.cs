@@ -137,7 +137,7 @@ namespace Bravara
                 indexCmd33.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
                 indexCmd33.Parameters.AddWithValue("@imgbarcod", kk);
                 // The signatory queries share this try with the insert, so a failed insert skips
-                // all of them. Any error is swallowed, and the report then prints with empty
+                // all of them. Any error is shown, and the permit then prints with empty
                 // signatory tables.
                 try
                 {
@@ -228,11 +228,14 @@ namespace Bravara
                 }
 
 
-                catch { }
+                catch (Exception ex)
+                {
+                    MessageBox.Show(ex.Message);
+                }
 
                 SqlDataAdapter dd56 = new SqlDataAdapter();
                 if (ClsFunction.ParvaneInInternet)
-                    dd56.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.ConEnternet);
+                    dd56.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 else
                     dd56.SelectCommand = new SqlCommand("select * from Table_ImageBarcode where IdKarbar=@IdKarbar ", ClsFunction.con);
                 dd56.SelectCommand.Parameters.AddWithValue("@IdKarbar", ClsFunction.IdKarbar);
