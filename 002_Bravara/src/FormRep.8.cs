@@ -381,7 +381,7 @@ namespace Bravara
 
 
             // The amount is formatted with N0, so group separators follow the current culture.
-            Smsm = " دهیاری " + Classfrm.DehyariName + ": مبلغ قابل پرداخت : " + ClsFunction.Val(dt.Rows[0][0].ToString().Trim()).ToString("N0") + Environment.NewLine + " مهلت پرداخت : " + TMohlat + "";
+            Smsm = " دهیاری " + Classfrm.DehyariName + ": مبلغ قابل پرداخت : " + (dt.Rows.Count > 0 ? ClsFunction.Val(dt.Rows[0][0].ToString().Trim()) : 0).ToString("N0") + Environment.NewLine + " مهلت پرداخت : " + TMohlat + "";
 
 
 
@@ -551,6 +551,9 @@ namespace Bravara
             // SmsM is taken as the number of message parts still allowed.
             double exist = ClsFunction.Val(dt2.Rows[0][0].ToString());
 
+
+            if (dt.Rows.Count < 1)
+                return;
 
             // The amount is rounded to a whole number before N0 formatting.
             Smsm = " دهیاری  " + Classfrm.DehyariName + " : " + TName + "  مبلغ قابل پرداخت : " + Math.Round(Convert.ToDouble(dt.Rows[0][0].ToString().Trim()), 0).ToString("N0") + " مهلت پرداخت : " + TMohlat + "";
