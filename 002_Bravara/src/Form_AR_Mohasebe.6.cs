@@ -243,7 +243,7 @@ namespace Bravara
             this.textboxX_fensaro1.Border.Class = "TextBoxBorder";
             this.textboxX_fensaro1.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
             this.textboxX_fensaro1.Location = new System.Drawing.Point(114, 35);
-            this.textboxX_fensaro1.MaxLength = 3;
+            this.textboxX_fensaro1.MaxLength = 150;
             this.textboxX_fensaro1.Name = "textboxX_fensaro1";
             this.textboxX_fensaro1.Size = new System.Drawing.Size(520, 20);
             this.textboxX_fensaro1.TabIndex = 239;
