@@ -212,7 +212,7 @@ namespace Bravara
                         else if (Id.Enabled == false)
                         {
 
-                            ClsFunction.FunQry(false, "update H_Table_JalaseAshkhas set Gfaal='" + checkBox1.Checked + "',Name = N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "', Famili= N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "', CodeMeli= '" + ClsFunction.Val(CodeMeli.Text.Trim()).ToString() + "', Telphon= '" + Telphon.Text.Trim().ToString().Replace("'", "''") + "', Address = N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "' where Id = '" + Id.Text.Trim().Replace("'", "''") + "'   ");                                                       
+                            ClsFunction.FunQry(false, "update H_Table_JalaseAshkhas set Gfaal='" + checkBox1.Checked + "',Name = N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "', Famili= N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "', CodeMeli= '" + CodeMeli.Text.Trim().ToString().Replace("'", "''") + "', Telphon= '" + Telphon.Text.Trim().ToString().Replace("'", "''") + "', Address = N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "' where Id = '" + Id.Text.Trim().Replace("'", "''") + "'   ");                                                       
                             dgcount = 1;
                             Reset();
                         }
