@@ -247,9 +247,9 @@ namespace Bravara
                 if (dtd.Rows[0][0].ToString() == "False")
                 {
                     DataTable dt1 = new DataTable();
-                    // This query has no Id <> filter, so editing an existing fine record in a
-                    // blocked year also finds that same record and stops the save.
-                    dt1 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListJVN  where  code_dy='" + ClsFunction.code_dy + "' and  IdZ='" + this.CodeList + "' and CoVn='" + this.CoVn.SelectedIndex + "'  and  TDateAsVn>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaVn<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
+                    // Excludes the record being edited by its Id, so saving an existing fine
+                    // record is not counted as a duplicate of itself.
+                    dt1 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListJVN  where Id <> '" + QuoteSql(TIdVn.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "' and  IdZ='" + this.CodeList + "' and CoVn='" + this.CoVn.SelectedIndex + "'  and  TDateAsVn>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaVn<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
                     if (dt1.Rows.Count > 0)
                     {
                         if (flagC == "0")
@@ -305,8 +305,8 @@ namespace Bravara
                 }
             }
 
-            // Any exception from the insert, the log call or the update is swallowed here. The
-            // method then returns silently, and the fields are not reset.
+            // Any exception from the insert, the log call or the update is shown to the user in
+            // interactive mode and passed on otherwise, and the fields are not reset.
             try
             {
                 if (this.NewButton.Enabled)
@@ -333,8 +333,14 @@ namespace Bravara
                     ResetJT();
                 }
             }
-            catch
-            { }
+            catch (Exception ex)
+            {
+                if (flagC != "0")
+                {
+                    throw;
+                }
+                FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            }
         }
 
 
