@@ -223,6 +223,12 @@ namespace Bravara
                         else
                             TTaMetrajh.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
                     }
+                    else
+                    {
+                        TAzMetrajh.Enabled = true;
+                        TTaMetrajh.Enabled = true;
+                        TAzMetrajh.Text = ""; TTaMetrajh.Text = "";
+                    }
                 }
                 else
                 {
@@ -272,7 +278,7 @@ namespace Bravara
             {
                 lengh = TName.Text.Length;
                 if (lengh > 50)
-                    TitleLabel.Text = "نام :" + TName.Text.Trim().Substring(1, 135);
+                    TitleLabel.Text = "نام :" + TName.Text.Trim().Substring(0, Math.Min(50, TName.Text.Trim().Length));
                 else
                 {
                     TitleLabel.Text = "نام :" + TName.Text.Trim();
