@@ -253,7 +253,7 @@ namespace Bravara
                 DarsadQ.SelectionStart = DarsadQ.Text.Length;
 
             }
-            if (ClsFunction.Val(DarsadQ.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(DarsadQ.Text.Remove(DarsadQ.SelectionStart, DarsadQ.SelectionLength).Insert(DarsadQ.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -405,6 +405,9 @@ namespace Bravara
                     if (tab1.SelectedTabIndex == 3)
                         CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(DgDarsadAtash, ""), path);
 
+                    if (tab1.SelectedTabIndex >= 4)
+                        CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(FindGrid(tab1.SelectedTab.AttachedControl), ""), path);
+
 
                 }
                 catch (Exception)
@@ -426,6 +429,19 @@ namespace Bravara
                 { }
 
             }
+        }
+
+        private Janus.Windows.GridEX.GridEX FindGrid(System.Windows.Forms.Control parent)
+        {
+            foreach (System.Windows.Forms.Control c in parent.Controls)
+            {
+                if (c is Janus.Windows.GridEX.GridEX)
+                    return (Janus.Windows.GridEX.GridEX)c;
+                Janus.Windows.GridEX.GridEX g = FindGrid(c);
+                if (g != null)
+                    return g;
+            }
+            return null;
         }
 
         private void tabControl2_Click(object sender, EventArgs e)
@@ -527,7 +543,7 @@ namespace Bravara
                 ZTH.SelectionStart = ZTH.Text.Length;
 
             }
-            if (ClsFunction.Val(ZTH.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(ZTH.Text.Remove(ZTH.SelectionStart, ZTH.SelectionLength).Insert(ZTH.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -556,7 +572,7 @@ namespace Bravara
                 ZTA.SelectionStart = ZTA.Text.Length;
 
             }
-            if (ClsFunction.Val(ZTA.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(ZTA.Text.Remove(ZTA.SelectionStart, ZTA.SelectionLength).Insert(ZTA.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -585,7 +601,7 @@ namespace Bravara
                 ZTD.SelectionStart = ZTD.Text.Length;
 
             }
-            if (ClsFunction.Val(ZTD.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(ZTD.Text.Remove(ZTD.SelectionStart, ZTD.SelectionLength).Insert(ZTD.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -614,7 +630,7 @@ namespace Bravara
                 ZPB.SelectionStart = ZPB.Text.Length;
 
             }
-            if (ClsFunction.Val(ZPB.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(ZPB.Text.Remove(ZPB.SelectionStart, ZPB.SelectionLength).Insert(ZPB.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -643,7 +659,7 @@ namespace Bravara
                 ZPS.SelectionStart = ZPS.Text.Length;
 
             }
-            if (ClsFunction.Val(ZPS.Text.ToString() + e.KeyChar.ToString()) > 1000)
+            if (ClsFunction.Val(ZPS.Text.Remove(ZPS.SelectionStart, ZPS.SelectionLength).Insert(ZPS.SelectionStart, e.KeyChar.ToString())) > 1000)
             {
                 e.Handled = true;
             }
@@ -804,6 +820,12 @@ namespace Bravara
                             DateTa.Text = set_data.date_roze.Substring(0, 4) + "/12/29";
 
 
+                    }
+                    else
+                    {
+                        DateAs.Enabled = true;
+                        DateTa.Enabled = true;
+                        DateAs.Text = ""; DateTa.Text = "";
                     }
                 }
                 else
