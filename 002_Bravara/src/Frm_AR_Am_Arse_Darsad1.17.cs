@@ -62,8 +62,8 @@ namespace Bravara
 
                 SaveButton.Enabled = true;
                 EditButton.Enabled = false;
-                Karbari.Enabled = true;
-                Zavabet.Enabled = true;
+                KarbariQ.Enabled = true;
+                TabageQ.Enabled = true;
 
 
                 DarsadQ.Enabled = true;
@@ -85,6 +85,12 @@ namespace Bravara
                         DateazQ.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01";
                         if (ClsFunction.IsDate(Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30")) DatetaQ.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
                         else DatetaQ.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+                    }
+                    else
+                    {
+                        DateazQ.Enabled = true;
+                        DatetaQ.Enabled = true;
+                        DateazQ.Text = ""; DatetaQ.Text = "";
                     }
                 }
 
@@ -176,6 +182,12 @@ namespace Bravara
 
 
                     }
+                    else
+                    {
+                        TDateAsA.Enabled = true;
+                        TDateTaA.Enabled = true;
+                        TDateAsA.Text = ""; TDateTaA.Text = "";
+                    }
                 }
                 else
                 {
@@ -233,7 +245,7 @@ namespace Bravara
                 TMasahatTaA.SelectionStart = TMasahatTaA.Text.Length;
             }
 
-            if (ClsFunction.Val(TMasahatTaA.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TMasahatTaA.Text.Remove(TMasahatTaA.SelectionStart, TMasahatTaA.SelectionLength).Insert(TMasahatTaA.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TMasahatTaA.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
 
@@ -271,7 +283,7 @@ namespace Bravara
                 TZaribt.SelectionStart = TZaribt.Text.Length;
             }
 
-            if (ClsFunction.Val(TZaribt.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TZaribt.Text.Remove(TZaribt.SelectionStart, TZaribt.SelectionLength).Insert(TZaribt.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TZaribt.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
 
@@ -308,7 +320,7 @@ namespace Bravara
                 TZibanaAs.SelectionStart = TZibanaAs.Text.Length;
             }
 
-            if (ClsFunction.Val(TZibanaAs.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TZibanaAs.Text.Remove(TZibanaAs.SelectionStart, TZibanaAs.SelectionLength).Insert(TZibanaAs.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TZibanaAs.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
 
@@ -345,7 +357,7 @@ namespace Bravara
                 TZibanaTa.SelectionStart = TZibanaTa.Text.Length;
             }
 
-            if (ClsFunction.Val(TZibanaTa.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TZibanaTa.Text.Remove(TZibanaTa.SelectionStart, TZibanaTa.SelectionLength).Insert(TZibanaTa.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TZibanaTa.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
 
@@ -382,7 +394,7 @@ namespace Bravara
                 TDarsadTa.SelectionStart = TDarsadTa.Text.Length;
             }
 
-            if (ClsFunction.Val(TDarsadTa.Text.ToString() + e.KeyChar.ToString()) > 100)
+            if (ClsFunction.Val(TDarsadTa.Text.Remove(TDarsadTa.SelectionStart, TDarsadTa.SelectionLength).Insert(TDarsadTa.SelectionStart, e.KeyChar.ToString())) > 100)
             {
                 e.Handled = true;
                 return;
@@ -504,6 +516,12 @@ namespace Bravara
 
 
                     }
+                    else
+                    {
+                        TDateAsVn.Enabled = true;
+                        TDateTaVn.Enabled = true;
+                        TDateAsVn.Text = ""; TDateTaVn.Text = "";
+                    }
                 }
                 else
                 {
@@ -556,6 +574,7 @@ namespace Bravara
 
 
 
+                SaveButton.Enabled = true;
                 EditButton.Enabled = false;
                 TmabJVn.Enabled = true;
                 TSharhM.Enabled = true;
@@ -574,6 +593,12 @@ namespace Bravara
                         else TDateTaM.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
 
 
+                    }
+                    else
+                    {
+                        TDateAsM.Enabled = true;
+                        TDateTaM.Enabled = true;
+                        TDateAsM.Text = ""; TDateTaM.Text = "";
                     }
                 }
                 else
@@ -634,6 +659,12 @@ namespace Bravara
                         TDateAsT.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01";
                         if (ClsFunction.IsDate(Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30")) TDateTaT.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
                         else TDateTaT.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+                    }
+                    else
+                    {
+                        TDateAsT.Enabled = true;
+                        TDateTaT.Enabled = true;
+                        TDateAsT.Text = ""; TDateTaT.Text = "";
                     }
                 }
                 else
