@@ -38,6 +38,10 @@ namespace Bravara
             this.TMabSVs.Enabled = true;
             this.TSharhVs.Enabled = true;
             this.CoVs.Enabled = true;
+            this.TDateAsVs.Enabled = true;
+            this.TDateTaVs.Enabled = true;
+            this.TDateAsVs.Text = "";
+            this.TDateTaVs.Text = "";
             if (ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable dataTable = new DataTable();
@@ -99,6 +103,10 @@ namespace Bravara
             this.TDarsadTa.Enabled = true;
             this.TSharhTa.Enabled = true;
             this.CoKF.Enabled = true;
+            this.TDateAsTa.Enabled = true;
+            this.TDateTaTa.Enabled = true;
+            this.TDateAsTa.Text = "";
+            this.TDateTaTa.Text = "";
             if (ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable dataTable = new DataTable();
@@ -160,6 +168,10 @@ namespace Bravara
             this.TZibanaTa.Enabled = true;
             this.TMabPz.Enabled = true;
             this.TSharhPA.Enabled = true;
+            this.TDateAsPA.Enabled = true;
+            this.TDateTaPA.Enabled = true;
+            this.TDateAsPA.Text = "";
+            this.TDateTaPA.Text = "";
             if (ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable dataTable = new DataTable();
@@ -367,7 +379,7 @@ namespace Bravara
                 this.ZPSH.Text = e.KeyChar.ToString();
                 this.ZPSH.SelectionStart = this.ZPSH.Text.Length;
             }
-            if (ClsFunction.Val(this.ZPSH.Text.ToString() + e.KeyChar.ToString()) > 1000.0)
+            if (ClsFunction.Val(this.ZPSH.Text.Remove(this.ZPSH.SelectionStart, this.ZPSH.SelectionLength).Insert(this.ZPSH.SelectionStart, e.KeyChar.ToString())) > 1000.0)
             {
                 e.Handled = true;
             }
@@ -393,7 +405,7 @@ namespace Bravara
                 this.ZPBH.Text = e.KeyChar.ToString();
                 this.ZPBH.SelectionStart = this.ZPBH.Text.Length;
             }
-            if (ClsFunction.Val(this.ZPBH.Text.ToString() + e.KeyChar.ToString()) > 1000.0)
+            if (ClsFunction.Val(this.ZPBH.Text.Remove(this.ZPBH.SelectionStart, this.ZPBH.SelectionLength).Insert(this.ZPBH.SelectionStart, e.KeyChar.ToString())) > 1000.0)
             {
                 e.Handled = true;
             }
@@ -460,6 +472,10 @@ namespace Bravara
             this.TMabAsle.Enabled = true;
             this.TMabJarime.Enabled = true;
             this.TSharhGderakht.Enabled = true;
+            this.TDateAsA1.Enabled = true;
+            this.TDateTaA1.Enabled = true;
+            this.TDateAsA1.Text = "";
+            this.TDateTaA1.Text = "";
             if (ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable dataTable = new DataTable();
@@ -521,6 +537,10 @@ namespace Bravara
             this.OmreD.Enabled = true;
             this.MablaghD.Enabled = true;
             this.SharhD.Enabled = true;
+            this.DateAzD.Enabled = true;
+            this.DateTaD.Enabled = true;
+            this.DateAzD.Text = "";
+            this.DateTaD.Text = "";
             if (ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable dataTable = new DataTable();
