@@ -64,6 +64,12 @@ namespace Bravara
                         else
                             TDateTaA2.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
                     }
+                    else
+                    {
+                        TDateTaA2.Enabled = true;
+                        TDateAsA2.Enabled = true;
+                        TDateTaA2.Text = ""; TDateAsA2.Text = "";
+                    }
                 }
                 else
                 {
@@ -113,6 +119,12 @@ namespace Bravara
                             TDateTaA3.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
                         else
                             TDateTaA3.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+                    }
+                    else
+                    {
+                        TDateTaA3.Enabled = true;
+                        TDateAsA3.Enabled = true;
+                        TDateTaA3.Text = ""; TDateAsA3.Text = "";
                     }
                 }
                 else
@@ -310,6 +322,12 @@ namespace Bravara
                         else
                             TDateTa14.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
                     }
+                    else
+                    {
+                        TDateAs14.Enabled = true;
+                        TDateTa14.Enabled = true;
+                        TDateAs14.Text = ""; TDateTa14.Text = "";
+                    }
                 }
                 else
                 {
@@ -358,6 +376,12 @@ namespace Bravara
                             TDateTa13.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
                         else
                             TDateTa13.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+                    }
+                    else
+                    {
+                        TDateAs13.Enabled = true;
+                        TDateTa13.Enabled = true;
+                        TDateAs13.Text = ""; TDateTa13.Text = "";
                     }
                 }
                 else
@@ -453,9 +477,9 @@ namespace Bravara
                     Tzarib14.SelectionStart = Tzarib14.Text.Length;
                 }
 
-                // The candidate value (current text plus the key) may not pass 1,000,000. For
-                // example, "100000" followed by "1" gives 1,000,001 and is refused.
-                if (ClsFunction.Val(Tzarib14.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+                // The candidate value (current text with the key placed at the caret) may not pass
+                // 1,000,000. For example, "100000" followed by "1" gives 1,000,001 and is refused.
+                if (ClsFunction.Val(Tzarib14.Text.Remove(Tzarib14.SelectionStart, Tzarib14.SelectionLength).Insert(Tzarib14.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
 
                 if (Tzarib14.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
 
@@ -499,7 +523,7 @@ namespace Bravara
                     TZarib13.SelectionStart = TZarib13.Text.Length;
                 }
 
-                if (ClsFunction.Val(TZarib13.Text.Trim() + e.KeyChar.ToString()) > 1000000) e.Handled = true;
+                if (ClsFunction.Val(TZarib13.Text.Remove(TZarib13.SelectionStart, TZarib13.SelectionLength).Insert(TZarib13.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
 
                 if (TZarib13.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
 
@@ -542,9 +566,9 @@ namespace Bravara
                 ZaribQ.SelectionStart = ZaribQ.Text.Length;
             }
 
-            // The limit is tested against the old text plus the key. For example, "99" followed by
-            // "9" gives 999, which is over 100, so the key is refused.
-            if (ClsFunction.Val(ZaribQ.Text.ToString() + e.KeyChar.ToString()) > 100) { e.Handled = true; }
+            // The limit is tested against the old text with the key placed at the caret. For
+            // example, "99" followed by "9" gives 999, which is over 100, so the key is refused.
+            if (ClsFunction.Val(ZaribQ.Text.Remove(ZaribQ.SelectionStart, ZaribQ.SelectionLength).Insert(ZaribQ.SelectionStart, e.KeyChar.ToString())) > 100) { e.Handled = true; }
         }
 
         /// <summary>
@@ -571,7 +595,7 @@ namespace Bravara
                 ArzeAzQ.Text = e.KeyChar.ToString();
                 ArzeAzQ.SelectionStart = ArzeAzQ.Text.Length;
             }
-            if (ClsFunction.Val(ArzeAzQ.Text.ToString() + e.KeyChar.ToString()) > 100) { e.Handled = true; }
+            if (ClsFunction.Val(ArzeAzQ.Text.Remove(ArzeAzQ.SelectionStart, ArzeAzQ.SelectionLength).Insert(ArzeAzQ.SelectionStart, e.KeyChar.ToString())) > 100) { e.Handled = true; }
         }
 
         /// <summary>
@@ -598,7 +622,7 @@ namespace Bravara
                 ArzeTaQ.Text = e.KeyChar.ToString();
                 ArzeTaQ.SelectionStart = ArzeTaQ.Text.Length;
             }
-            if (ClsFunction.Val(ArzeTaQ.Text.ToString() + e.KeyChar.ToString()) > 100) { e.Handled = true; }
+            if (ClsFunction.Val(ArzeTaQ.Text.Remove(ArzeTaQ.SelectionStart, ArzeTaQ.SelectionLength).Insert(ArzeTaQ.SelectionStart, e.KeyChar.ToString())) > 100) { e.Handled = true; }
         }
 
         private void DarsadZ_KeyPress(object sender, KeyPressEventArgs e)
@@ -614,9 +638,9 @@ namespace Bravara
             }
 
 
-            // The candidate value may not exceed 100. For example, "50" followed by "1" gives 501
-            // and is refused.
-            if (ClsFunction.Val(DarsadZ.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+            // The candidate value, with the key placed at the caret, may not exceed 100. For
+            // example, "50" followed by "1" gives 501 and is refused.
+            if (ClsFunction.Val(DarsadZ.Text.Remove(DarsadZ.SelectionStart, DarsadZ.SelectionLength).Insert(DarsadZ.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
 
             if (DarsadZ.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
 
