@@ -136,8 +136,8 @@ namespace Bravara
                     DataTable DtZarib = new DataTable();
                     // Table_Setting is expected to have a row. Rows[0] throws if it has none.
                     DtZarib = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
-                    // When the flag is any other value, the date boxes keep their earlier text and
-                    // enabled state.
+                    // When the flag is any other value, the date boxes are cleared and enabled for
+                    // typing.
                     if (DtZarib.Rows[0][0].ToString() == "False")
                     {
                         Tarikh_Az.Enabled = false;
@@ -150,6 +150,13 @@ namespace Bravara
                         // 12/30 is used only when IsDate accepts it.
                         if (ClsFunction.IsDate(Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30")) Tarikh_Ta.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
                         else Tarikh_Ta.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+                    }
+                    else
+                    {
+                        Tarikh_Az.Enabled = true;
+                        Tarikh_Ta.Enabled = true;
+                        Tarikh_Az.Text = "";
+                        Tarikh_Ta.Text = "";
                     }
 
                 }
