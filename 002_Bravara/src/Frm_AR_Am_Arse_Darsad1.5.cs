@@ -10,7 +10,7 @@ namespace Bravara
     {
         public void SaveZaribMashgalF()
         {
-            if (ClsFunction.code_dy.Substring(0, 2) == "04")
+            if (this.NewButton.Enabled && ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable Chek = new DataTable();
                 Chek = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
@@ -102,7 +102,7 @@ namespace Bravara
         }
         public void SaveZaribElhag()
         {
-            if (ClsFunction.code_dy.Substring(0, 2) == "04")
+            if (this.NewButton.Enabled && ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable Chek = new DataTable();
                 Chek = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
@@ -204,7 +204,7 @@ namespace Bravara
         public void SaveZaribGDra()
         {
 
-            if (ClsFunction.code_dy.Substring(0, 2) == "04")
+            if (this.NewButton.Enabled && ClsFunction.code_dy.Substring(0, 2) == "04")
             {
                 DataTable Chek = new DataTable();
                 Chek = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
