@@ -152,6 +152,10 @@ namespace Bravara
 							rs = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							if (rs != DialogResult.Yes)
 							{
+								if (s1 != "")
+								{
+									ClsFunction.FunQry(false,"update Table_ER_ZarayebParvane set DateTa='' where  code_dy='" + ClsFunction.code_dy +"'" + "  and   Id = '" + SqlText(s2) + "' and  IdZ='" + CodeList + "'" + "and  Zavabet='" + this.Zavabet.SelectedIndex + "'" + " and Karbari='" + this.Karbari.SelectedIndex + "' ");
+								}
 								this.Co2.Focus();
 								return;
 							}
