@@ -35,7 +35,7 @@ namespace Bravara
 						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
 						"/12/30' "
 					}));
-					bool flag2 = dataTable.Rows.Count > 0;
+					bool flag2 = dataTable.Rows.Count > 0 && this.NewButton.Enabled;
 					checked
 					{
 						if (flag2)
@@ -237,7 +237,7 @@ namespace Bravara
 						Conversions.ToString(set_data.date_roze.Substring(0, 4)),
 						"/12/30' "
 					}));
-					bool flag2 = dataTable.Rows.Count > 0;
+					bool flag2 = dataTable.Rows.Count > 0 && this.NewButton.Enabled;
 					checked
 					{
 						if (flag2)
@@ -357,7 +357,7 @@ namespace Bravara
 												((Control)this.TMasahatTaA).Text.Trim().Replace("'", "''"),
 												"',TMabAt='",
 												((Control)this.TMabAt).Text.Trim().Replace("'", "''"),
-												"', TSharhA='",
+												"', TSharhA=N'",
 												((Control)this.TSharhA).Text.Trim().Replace("'", "''"),
 												"' where Id = '",
 												((Control)this.TIdDPA).Text.Trim().Replace("'", "''"),
