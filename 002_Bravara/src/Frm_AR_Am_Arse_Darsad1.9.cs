@@ -24,7 +24,7 @@ namespace Bravara
                 dtsalF = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
                 if (dtsalF.Rows[0][0].ToString() == "False")
                 {
-                    DataTable dt0 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebLisParvaneAlmosana  where  code_dy='" + ClsFunction.code_dy + "' and  IdZ='" + CodeList + "'  and  TDateAsPA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaPA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
+                    DataTable dt0 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebLisParvaneAlmosana  where Id <> '" + SqlSafe(TIdZP.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "' and  IdZ='" + CodeList + "'  and  TDateAsPA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaPA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
                     if (dt0.Rows.Count > 0)
                     {
                         if (flagC == "0")
@@ -101,7 +101,7 @@ namespace Bravara
                 dtsalF = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
                 if (dtsalF.Rows[0][0].ToString() == "False")
                 {
-                    DataTable dt0 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListTagirkarbari  where  code_dy='" + ClsFunction.code_dy + "' and IdZ='" + CodeList + "'  and CoKF='" + CoKF.SelectedIndex.ToString() + "' and CoKD='" + CoKD.SelectedIndex.ToString() + "'  and  TDateAsTa>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaTa<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
+                    DataTable dt0 = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListTagirkarbari  where Id <> '" + SqlSafe(TIdTk.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "' and IdZ='" + CodeList + "'  and CoKF='" + CoKF.SelectedIndex.ToString() + "' and CoKD='" + CoKD.SelectedIndex.ToString() + "'  and  TDateAsTa>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaTa<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
                     if (dt0.Rows.Count > 0)
                     {
                         if (flagC == "0")
