@@ -112,7 +112,7 @@ namespace Bravara
                 if (TblAunt.Rows[0][0].ToString() == "False")
                 {
 
-                    TblAunt = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListhafari  where   Noe=" + conoe2.SelectedIndex + " and  IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' and  TDateAsA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
+                    TblAunt = ClsFunction.FunQry(false, "select  Id FROM Table_ER_ZarayebListhafari  where Id <> '" + TIdHafari.Text.Trim().Replace("'", "''") + "' and   Noe=" + conoe2.SelectedIndex + " and  IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' and  TDateAsA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateTaA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30' ");
 
                     if (TblAunt.Rows.Count > 0)
                     {
