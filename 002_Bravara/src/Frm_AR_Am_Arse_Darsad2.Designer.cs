@@ -696,7 +696,7 @@ namespace Bravara {
 			this.textboxX_fensaroAll1.Border.Class = "TextBoxBorder";
 			this.textboxX_fensaroAll1.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
 			this.textboxX_fensaroAll1.Location = new System.Drawing.Point(163, 93);
-			this.textboxX_fensaroAll1.MaxLength = 9;
+			this.textboxX_fensaroAll1.MaxLength = 10;
 			this.textboxX_fensaroAll1.Name = "textboxX_fensaroAll1";
 			this.textboxX_fensaroAll1.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.textboxX_fensaroAll1.Size = new System.Drawing.Size(182, 20);
@@ -723,7 +723,7 @@ namespace Bravara {
 			this.textboxX_fensaroAll2.Enabled = false;
 			this.textboxX_fensaroAll2.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
 			this.textboxX_fensaroAll2.Location = new System.Drawing.Point(682, 93);
-			this.textboxX_fensaroAll2.MaxLength = 9;
+			this.textboxX_fensaroAll2.MaxLength = 10;
 			this.textboxX_fensaroAll2.Name = "textboxX_fensaroAll2";
 			this.textboxX_fensaroAll2.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.textboxX_fensaroAll2.Size = new System.Drawing.Size(137, 20);
@@ -1076,7 +1076,7 @@ namespace Bravara {
 			this.TTaMetrajh.Border.Class = "TextBoxBorder";
 			this.TTaMetrajh.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
 			this.TTaMetrajh.Location = new System.Drawing.Point(164, 54);
-			this.TTaMetrajh.MaxLength = 9;
+			this.TTaMetrajh.MaxLength = 10;
 			this.TTaMetrajh.Name = "TTaMetrajh";
 			this.TTaMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ekhtiari;
 			this.TTaMetrajh.Size = new System.Drawing.Size(137, 20);
@@ -1105,7 +1105,7 @@ namespace Bravara {
 			this.TAzMetrajh.Enabled = false;
 			this.TAzMetrajh.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
 			this.TAzMetrajh.Location = new System.Drawing.Point(661, 53);
-			this.TAzMetrajh.MaxLength = 9;
+			this.TAzMetrajh.MaxLength = 10;
 			this.TAzMetrajh.Name = "TAzMetrajh";
 			this.TAzMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.Ejbari;
 			this.TAzMetrajh.Size = new System.Drawing.Size(137, 20);
@@ -1747,7 +1747,7 @@ namespace Bravara {
 						"GrohRosta=N'" + comboBoxEx1.SelectedIndex + "',Noe=N'" + Co1.SelectedIndex +
 						"',Mab=N'" + ClsFunction.Val(TName.Text.Trim()) + "',Sharh=N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) +
 						"',DateAs=N'" + textboxX_fensaroAll2.Text.Trim() + "',DateTa=N'" + textboxX_fensaroAll1.Text.Trim() +
-						"' where  code_dy='" + ClsFunction.code_dy + "'  and  Id = '" + TId.Text.Trim() + "' ");
+						"',Flag='0' where  code_dy='" + ClsFunction.code_dy + "'  and  Id = '" + TId.Text.Trim() + "' ");
 					dgcount = 1;
 				}
                 if (flagC == "0")
@@ -1894,6 +1894,12 @@ namespace Bravara {
 							textboxX_fensaroAll1.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30";
 						else
 							textboxX_fensaroAll1.Text = Fensaro.set_data.date_roze.Substring(0, 4) + "/12/29";
+					}
+					else
+					{
+						textboxX_fensaroAll2.Enabled = true;
+						textboxX_fensaroAll1.Enabled = true;
+						textboxX_fensaroAll2.Text = ""; textboxX_fensaroAll1.Text = "";
 					}
 				}
 				else
@@ -2100,8 +2106,8 @@ namespace Bravara {
 						"' and IdZ='" + CodeList + "'  ");
 					if (dtcod.Rows.Count == 0)
 					{
-						ClsFunction.FunQry(false, " update Table_ER_ArzeshMamelat set  code_dy='" + ClsFunction.code_dy +
-							"'  and Khosusiat='0' where Id='" + CodeList + "' ");
+						ClsFunction.FunQry(false, " update Table_ER_ArzeshMamelat set  Khosusiat='0' where code_dy='" + ClsFunction.code_dy +
+							"'  and Id='" + CodeList + "' ");
 					}
 					Sharh_Save_DeleteDaftarche();
 					//***گزارش کارکرد
@@ -2210,9 +2216,11 @@ namespace Bravara {
 			if (dtr2.Rows.Count < 1)
 			{
 				Co2.SelectedIndex = 0;
+				TAzMetrajh.Text = "";
 				TTaMetrajh.Text = "";
 				TDarsad.Text = "";
 				TSharhlist.Text = "";
+				TAzMetrajh.Enabled = true;
 				TTaMetrajh.Enabled = true;
 				TDarsad.Enabled = true;
 				TSharhlist.Enabled = true;
@@ -2257,7 +2265,7 @@ namespace Bravara {
 			{
 				lengh = TName.Text.Length;
 				if (lengh > 50)
-					TitleLabel.Text = "نام :" + TName.Text.Trim().Substring(1, 135);
+					TitleLabel.Text = "نام :" + TName.Text.Trim().Substring(0, Math.Min(50, TName.Text.Trim().Length));
 				else
 				{
 					TitleLabel.Text = "نام :" + TName.Text.Trim();
@@ -2597,7 +2605,7 @@ namespace Bravara {
 				e.Handled = true;
 			}
 
-			if (ClsFunction.Val(TZaArzMabar.Text.Trim() + e.KeyChar.ToString()) > 100)
+			if (ClsFunction.Val(TZaArzMabar.Text.Remove(TZaArzMabar.SelectionStart, TZaArzMabar.SelectionLength).Insert(TZaArzMabar.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
 				e.Handled = true;
 
 			if (TZaArzMabar.SelectedText.Length == TZaArzMabar.Text.Length && char.IsDigit(e.KeyChar))
@@ -2621,7 +2629,7 @@ namespace Bravara {
 			{
 				e.Handled = true;
 			}
-			if (ClsFunction.Val(TZaArzMabar2.Text.Trim() + e.KeyChar.ToString()) > 100)
+			if (ClsFunction.Val(TZaArzMabar2.Text.Remove(TZaArzMabar2.SelectionStart, TZaArzMabar2.SelectionLength).Insert(TZaArzMabar2.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
 				e.Handled = true;
 
 			if (TZaArzMabar2.SelectedText.Length == TZaArzMabar2.Text.Length && char.IsDigit(e.KeyChar))
