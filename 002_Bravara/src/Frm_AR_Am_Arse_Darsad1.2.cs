@@ -88,7 +88,7 @@ namespace Bravara
             this.Tarikh_Ta.Border.Class = "TextBoxBorder";
             this.Tarikh_Ta.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
             this.Tarikh_Ta.Location = new System.Drawing.Point(195, 54);
-            this.Tarikh_Ta.MaxLength = 9;
+            this.Tarikh_Ta.MaxLength = 10;
             this.Tarikh_Ta.Name = "Tarikh_Ta";
             this.Tarikh_Ta.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.Tarikh_Ta.Size = new System.Drawing.Size(137, 20);
@@ -115,7 +115,7 @@ namespace Bravara
             this.Tarikh_Az.Enabled = false;
             this.Tarikh_Az.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
             this.Tarikh_Az.Location = new System.Drawing.Point(415, 54);
-            this.Tarikh_Az.MaxLength = 9;
+            this.Tarikh_Az.MaxLength = 10;
             this.Tarikh_Az.Name = "Tarikh_Az";
             this.Tarikh_Az.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.Tarikh_Az.Size = new System.Drawing.Size(137, 20);
@@ -403,7 +403,7 @@ namespace Bravara
             this.DateTaD.Border.Class = "TextBoxBorder";
             this.DateTaD.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
             this.DateTaD.Location = new System.Drawing.Point(196, 54);
-            this.DateTaD.MaxLength = 9;
+            this.DateTaD.MaxLength = 10;
             this.DateTaD.Name = "DateTaD";
             this.DateTaD.NoeEjbariAll = fensaro.NoeEjbariAll.HichKodam;
             this.DateTaD.Size = new System.Drawing.Size(137, 20);
@@ -430,7 +430,7 @@ namespace Bravara
             this.DateAzD.Enabled = false;
             this.DateAzD.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
             this.DateAzD.Location = new System.Drawing.Point(416, 54);
-            this.DateAzD.MaxLength = 9;
+            this.DateAzD.MaxLength = 10;
             this.DateAzD.Name = "DateAzD";
             this.DateAzD.NoeEjbariAll = fensaro.NoeEjbariAll.Elzamikhersousa;
             this.DateAzD.Size = new System.Drawing.Size(137, 20);

@@ -658,7 +658,7 @@ namespace Bravara
             this.TTaMetrajh.Border.Class = "TextBoxBorder";
             this.TTaMetrajh.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
             this.TTaMetrajh.Location = new System.Drawing.Point(136, 54);
-            this.TTaMetrajh.MaxLength = 9;
+            this.TTaMetrajh.MaxLength = 10;
             this.TTaMetrajh.Name = "TTaMetrajh";
             this.TTaMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.AlphaNumeric;
             this.TTaMetrajh.Size = new System.Drawing.Size(137, 20);
@@ -687,7 +687,7 @@ namespace Bravara
             this.TAzMetrajh.Enabled = false;
             this.TAzMetrajh.FocusHighlightColor = System.Drawing.Color.FromArgb(((int)(((byte)(255)))), ((int)(((byte)(255)))), ((int)(((byte)(192)))));
             this.TAzMetrajh.Location = new System.Drawing.Point(727, 53);
-            this.TAzMetrajh.MaxLength = 9;
+            this.TAzMetrajh.MaxLength = 10;
             this.TAzMetrajh.Name = "TAzMetrajh";
             this.TAzMetrajh.NoeEjbariAll = fensaro.NoeEjbariAll.NumbericEn;
             this.TAzMetrajh.Size = new System.Drawing.Size(137, 20);
