@@ -253,7 +253,7 @@ namespace Bravara
             {
                 string Idmax = "";
 
-                if (TIdS.Text.Trim() == "")
+                if (Idmax == "")
                 {
                     System.Data.DataTable ds = new System.Data.DataTable();
                     ds = ClsFunction.FunQry(false, "select max(Id) from Table_AR_Am_Ayan_Sakhteman");
