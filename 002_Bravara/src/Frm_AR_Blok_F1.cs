@@ -127,7 +127,7 @@ namespace Bravara
         {
             try
             {
-                if (formtype == 0 || formtype == 1)
+                if (formtype == 0 || formtype == 1 || formtype == 2)
                 {
                     if (Classfrm.f1Form_ER_Zamin.Visible)
                     {
