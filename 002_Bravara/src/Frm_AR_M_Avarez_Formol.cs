@@ -327,6 +327,8 @@ namespace Bravara
 
         private void DgP_DoubleClick(object sender, EventArgs e)
         {
+            if (DgP.CurrentRow == null)
+                return;
             if (TMohasebeEn.SelectionStart < TMohasebeEn.Text.Length)
             {
                 try
@@ -426,7 +428,7 @@ namespace Bravara
         {
             if (e.KeyCode == Keys.Escape)
                 this.Close();
-            if (e.KeyCode == Keys.Back)
+            if (e.KeyCode == Keys.Back && TMohasebeEn.Enabled == true)
             {
                 if (listEn.Items.Count > 0 && listFa.Items.Count > 0)
                 {
@@ -659,10 +661,11 @@ namespace Bravara
                 {
 
 
-                    // DeleteButton.Enabled picks the statement. Disabled inserts a new row and
-                    // enabled updates the stored one. Both branches write Flag '0', so a save also
-                    // clears the edit lock set in Edit.
-                    if (DeleteButton.Enabled == false)
+                    // DeleteButton and TMohasebeEn pick the statement. Insert mode (Delete
+                    // disabled, formula box enabled) inserts a new row; an edit, also the locked
+                    // edit of a formula already used in calculations, updates the stored one. Both
+                    // branches write Flag '0', so a save also clears the edit lock set in Edit.
+                    if (DeleteButton.Enabled == false && TMohasebeEn.Enabled == true)
                     {
 
                         ClsFunction.FunQry(false, "insert into Table_AR_M_Avarez_Formul (Id,code_dy,CodeAvarez,CodeAvarezNahve,FormulEn,FormulFa,Flag) values('" + ClsFunction.MaxId("Table_AR_M_Avarez_Formul", "", " and  CodeAvarez='" + CodeAvarez + "' and CodeAvarezNahve='" + CodeAvarezNahve + "' and code_dy='" + ClsFunction.code_dy + "'") + "','" + ClsFunction.code_dy + "','" + CodeAvarez + "','" + CodeAvarezNahve + "','" + valueEn.Replace("'", "''") + "','" + valueFa.Replace("'", "''") + "','0')");
@@ -680,7 +683,7 @@ namespace Bravara
                                         "ثبت", "دهیاری", this.Text.Trim(), Sharh_save_delete, "");
                         Sharh_save_delete = "";
                     }
-                    if (DeleteButton.Enabled == true)
+                    else
                     {
                         ClsFunction.FunQry(false, "update Table_AR_M_Avarez_Formul set FormulEn='" + valueEn.Replace("'", "''") + "' ,  Formulfa='" + valueFa.Replace("'", "''") + "',Flag='0' where CodeAvarez='" + CodeAvarez + "' and code_dy='" + ClsFunction.code_dy + "' and CodeAvarezNahve='" + CodeAvarezNahve + "' ");
                         string Sharh_Edit = "";
