@@ -30,9 +30,9 @@ namespace Bravara
                 TDT16.Text = e.KeyChar.ToString();
                 TDT16.SelectionStart = TDT16.Text.Length;
             }
-            // The 100 cap assumes the key is appended at the end, whatever the caret position. For
+            // The 100 cap checks the text as it would read with the key placed at the caret. For
             // example, "10" plus "5" gives 105, which is rejected.
-            if (ClsFunction.Val(TDT16.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT16.Text.Remove(TDT16.SelectionStart, TDT16.SelectionLength).Insert(TDT16.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -70,7 +70,7 @@ namespace Bravara
                 TDT17.Text = e.KeyChar.ToString();
                 TDT17.SelectionStart = TDT17.Text.Length;
             }
-            if (ClsFunction.Val(TDT17.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT17.Text.Remove(TDT17.SelectionStart, TDT17.SelectionLength).Insert(TDT17.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -101,7 +101,7 @@ namespace Bravara
                 TDT18.Text = e.KeyChar.ToString();
                 TDT18.SelectionStart = TDT18.Text.Length;
             }
-            if (ClsFunction.Val(TDT18.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT18.Text.Remove(TDT18.SelectionStart, TDT18.SelectionLength).Insert(TDT18.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -132,7 +132,7 @@ namespace Bravara
                 TDT19.Text = e.KeyChar.ToString();
                 TDT19.SelectionStart = TDT19.Text.Length;
             }
-            if (ClsFunction.Val(TDT19.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT19.Text.Remove(TDT19.SelectionStart, TDT19.SelectionLength).Insert(TDT19.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -163,7 +163,7 @@ namespace Bravara
                 TDT21.Text = e.KeyChar.ToString();
                 TDT21.SelectionStart = TDT21.Text.Length;
             }
-            if (ClsFunction.Val(TDT21.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT21.Text.Remove(TDT21.SelectionStart, TDT21.SelectionLength).Insert(TDT21.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -194,7 +194,7 @@ namespace Bravara
                 TDT22.Text = e.KeyChar.ToString();
                 TDT22.SelectionStart = TDT22.Text.Length;
             }
-            if (ClsFunction.Val(TDT22.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT22.Text.Remove(TDT22.SelectionStart, TDT22.SelectionLength).Insert(TDT22.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
@@ -225,7 +225,7 @@ namespace Bravara
                 TDT23.Text = e.KeyChar.ToString();
                 TDT23.SelectionStart = TDT23.Text.Length;
             }
-            if (ClsFunction.Val(TDT23.Text.Trim() + e.KeyChar.ToString()) > 100.0)
+            if (ClsFunction.Val(TDT23.Text.Remove(TDT23.SelectionStart, TDT23.SelectionLength).Insert(TDT23.SelectionStart, e.KeyChar.ToString()).Trim()) > 100.0)
             {
                 e.Handled = true;
             }
