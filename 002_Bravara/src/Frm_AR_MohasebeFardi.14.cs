@@ -917,24 +917,24 @@ namespace Bravara
             int i = 0;
             while (i <= Dt.Rows.Count - 1)
             {
-                if (Dt.Rows[i][8].ToString().Trim() == "0")
+                if (Dt.Rows[i][7].ToString().Trim() == "0")
                 {
-                    Dt.Rows[i][8] = "افراد بهزیستی";
+                    Dt.Rows[i][7] = "افراد بهزیستی";
                 }
 
-                if (Dt.Rows[i][8].ToString().Trim() == "1")
+                if (Dt.Rows[i][7].ToString().Trim() == "1")
                 {
-                    Dt.Rows[i][8] = "کمیته امداد";
+                    Dt.Rows[i][7] = "کمیته امداد";
                 }
 
-                if (Dt.Rows[i][8].ToString().Trim() == "2")
+                if (Dt.Rows[i][7].ToString().Trim() == "2")
                 {
-                    Dt.Rows[i][8] = "مجوز شورا";
+                    Dt.Rows[i][7] = "مجوز شورا";
                 }
 
-                if (Dt.Rows[i][8].ToString().Trim() == "3")
+                if (Dt.Rows[i][7].ToString().Trim() == "3")
                 {
-                    Dt.Rows[i][8] = "ندارد";
+                    Dt.Rows[i][7] = "ندارد";
                 }
 
                 i++;
