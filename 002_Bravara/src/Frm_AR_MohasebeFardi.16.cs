@@ -316,8 +316,7 @@ namespace Bravara
 				mycom.Parameters.AddWithValue("TMabkol2", ClsFunction.Val(this.TMabkol2.Text) );
 				mycom.Parameters.AddWithValue("TSharh2", this.TSharh2.Text );
 				mycom.Parameters.AddWithValue("Avarez", this.TAvarez.Tag.ToString());
-			// Insert reads the discount condition from comboTakhfif2, while update reads it from
-			// comboTakhfif. A change to one combo does not carry over to the other path.
+			// Insert and update both read the discount condition from comboTakhfif2.
 			mycom.Parameters.AddWithValue("Shart_T", comboTakhfif2.SelectedIndex.ToString() );
 
                 mycom.ExecuteNonQuery();
@@ -382,15 +381,15 @@ namespace Bravara
 				mycomre.Parameters.AddWithValue("TMabkol2", ClsFunction.Val(this.TMabkol2.Text) );
 				mycomre.Parameters.AddWithValue("TSharh2", this.TSharh2.Text );
 				mycomre.Parameters.AddWithValue("Avarez", this.TAvarez.Tag.ToString());
-				mycomre.Parameters.AddWithValue("Shart_T", comboTakhfif.SelectedIndex.ToString() );
-				// A failed update is ignored silently. The detail rows below are still deleted and
-				// rewritten for that Id.
+				mycomre.Parameters.AddWithValue("Shart_T", comboTakhfif2.SelectedIndex.ToString() );
+				// A failed update is passed on to the caller. The detail rows below are then left
+				// untouched and the form keeps its data.
 				try
 
 				{
 				mycomre.ExecuteNonQuery();
 				}
-				catch{}
+				catch{ throw; }
 
 				this.dgcount =0;
 				}
