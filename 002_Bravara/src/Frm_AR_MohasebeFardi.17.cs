@@ -169,8 +169,10 @@ namespace Bravara
                             {
                                 _ = sqlCommand.ExecuteNonQuery();
                             }
-                            catch
+                            catch (Exception ex)
                             {
+                                MsgBox.ShowMessage(MsgBoxStyle.OkOnly, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                return;
                             }
 
                             text2 = "";
