@@ -97,7 +97,7 @@ namespace Bravara
                         cmd.Parameters.AddWithValue("TMasahatK", ClsFunction.Val(TMasahatK3.Text));
                         cmd.Parameters.AddWithValue("TArzeMabar", ClsFunction.Val(TArzeMabar3.Text));
                         cmd.Parameters.AddWithValue("CoZavabet", CoZavabet3.SelectedIndex);
-                        cmd.Parameters.AddWithValue("ChSaken2", ChSaken3.Checked);
+                        cmd.Parameters.AddWithValue("ChSaken2", ChSaken4.Checked);
                         // Type 2 never uses the co-owner or first and second floor area and fee
                         // columns. They are written as 0 so the shared table still gets a value
                         // for every column.
@@ -188,13 +188,17 @@ namespace Bravara
                         cmd.Parameters.AddWithValue("Id", TId4.Text.Trim());
                         cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 
-                        // An exception from the update is caught and ignored here. Execution
-                        // continues to the area-row replacement and the reset.
+                        // An exception from the update is reported here, and the save stops
+                        // before the area-row replacement and the reset.
                         try
                         {
                             cmd.ExecuteNonQuery();
                         }
-                        catch { }
+                        catch (Exception ex)
+                        {
+                            FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                            return;
+                        }
 
                         // dgcount 0 marks an edit, as opposed to the 1 set after an insert.
                         dgcount = 0;
@@ -236,7 +240,7 @@ namespace Bravara
                     }
 
                     // The form is cleared only after the record and all area rows have been
-                    // written. Cancelling skips it, and so do failures outside the caught update.
+                    // written. Cancelling skips it, and so do failures.
                     Reset1();
                 }
                 else
@@ -309,9 +313,7 @@ namespace Bravara
                     if (TId5.Enabled == false)
                     {
                         cmd.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash, \r\n            TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=5 and Id = @Id and  code_dy=@code_dy   ";
-                        // On update the Id goes through Val, so text such as "0012" is matched as
-                        // 12.
-                        cmd.Parameters.AddWithValue("Id", ClsFunction.Val(TId5.Text.Trim()).ToString());
+                        cmd.Parameters.AddWithValue("Id", TId5.Text.Trim());
                         cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
                     }
 
@@ -357,7 +359,7 @@ namespace Bravara
                     cmd.Parameters.AddWithValue("TMabGT", 0);
                     cmd.Parameters.AddWithValue("Shart_T", comboTakhfif5.SelectedIndex.ToString());
                     // The description log, the dgcount flag and the form reset run only if the
-                    // statement succeeds. A failure is caught silently and leaves the form as it
+                    // statement succeeds. A failure shows its message and leaves the form as it
                     // is, so the user can try again.
                     try
                     {
@@ -370,7 +372,10 @@ namespace Bravara
 
                         Reset1();
                     }
-                    catch { }
+                    catch (Exception ex)
+                    {
+                        FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    }
 
 
                 }
