@@ -92,10 +92,7 @@ namespace Bravara
                         // kind-6 row of the current code_dy. Noe, Avarez and Id are not in the SET
                         // list and keep the values they were inserted with.
                         Sc.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=6 and Id = @WhereId and  code_dy=@code_dy   ";
-                        // The Id text is normalised through Val and sent as a string, for example
-                        // "0042" becomes "42". An Id that does not parse matches no row, and the
-                        // update then changes nothing without any error.
-                        Sc.Parameters.AddWithValue("WhereId", ClsFunction.Val(TId6.Text.Trim()).ToString());
+                        Sc.Parameters.AddWithValue("WhereId", TId6.Text.Trim());
                         Sc.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
                     }
 
@@ -145,8 +142,7 @@ namespace Bravara
                     Sc.Parameters.AddWithValue("Shart_T", comboTakhfif6.SelectedIndex.ToString());
 
                     // The form is reset only after the statement succeeds. Any exception is
-                    // swallowed with no message, so a failed save leaves the form as it was
-                    // without telling the user.
+                    // shown to the user, and a failed save leaves the form as it was.
                     try
                     {
                         Sc.ExecuteNonQuery();
@@ -157,8 +153,9 @@ namespace Bravara
                         dgcount = 1;
                         Reset1();
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        FarsiMessageBox.MsgBox.ShowMessage(int.Parse("0"), ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     }
                 }
             }
@@ -228,9 +225,9 @@ namespace Bravara
                     if (TId7.Enabled == false)
                     {
                         // Noe, Avarez and Id are left unchanged by the update. Only the row
-                        // matching Noe=7, the normalised Id and code_dy is affected.
+                        // matching Noe=7, the Id and code_dy is affected.
                         Sc.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=7 and Id = @WhereId and  code_dy=@code_dy   ";
-                        Sc.Parameters.AddWithValue("WhereId", ClsFunction.Val(TId7.Text.Trim()).ToString());
+                        Sc.Parameters.AddWithValue("WhereId", TId7.Text.Trim());
                         Sc.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
                     }
 
@@ -274,7 +271,7 @@ namespace Bravara
                     Sc.Parameters.AddWithValue("TZaribGT", 0);
                     Sc.Parameters.AddWithValue("TMabGT", 0);
                     // The index is stored as text, and -1 means no selection. Just as in Save6, a
-                    // database error is swallowed below and the form is reset only on success.
+                    // database error is shown below and the form is reset only on success.
                     Sc.Parameters.AddWithValue("Shart_T", comboTakhfif7.SelectedIndex.ToString());
                     try
                     {
@@ -284,8 +281,9 @@ namespace Bravara
                         dgcount = 1;
                         Reset1();
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        FarsiMessageBox.MsgBox.ShowMessage(int.Parse("0"), ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     }
                 }
             }
