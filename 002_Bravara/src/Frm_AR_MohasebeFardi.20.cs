@@ -94,9 +94,7 @@ namespace Bravara
                 // The filter on Noe=8 plus code_dy keeps the update to this kind's row with that
                 // Id, even if a kind 9 row shares the Id.
                 cmd.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=8 and Id = @WhereId and  code_dy=@code_dy   ";
-                // The Id text goes through Val before being sent, so the value compared is the
-                // numeric reading of the box, turned back into text.
-                cmd.Parameters.AddWithValue("WhereId", ClsFunction.Val(TId8.Text.Trim()).ToString());
+                cmd.Parameters.AddWithValue("WhereId", TId8.Text.Trim());
                 // The insert branch also adds code_dy. Adding it here keeps the name present in
                 // whichever branch ran, and the shared parameters below must not add it again.
                 cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
@@ -162,8 +160,9 @@ namespace Bravara
                 dgcount = 1;
                 Reset1();
             }
-            catch
+            catch (Exception ex)
             {
+                MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign);
             }
         }
 
@@ -239,7 +238,7 @@ namespace Bravara
             {
                 // The Noe=9 filter keeps kind 8 rows with the same Id untouched.
                 cmd.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=9 and Id = @WhereId and  code_dy=@code_dy   ";
-                cmd.Parameters.AddWithValue("WhereId", ClsFunction.Val(TId9.Text.Trim()).ToString());
+                cmd.Parameters.AddWithValue("WhereId", TId9.Text.Trim());
                 cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
             }
 
@@ -295,8 +294,9 @@ namespace Bravara
                 dgcount = 1;
                 Reset1();
             }
-            catch
+            catch (Exception ex)
             {
+                MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign);
             }
         }
         #endregion
