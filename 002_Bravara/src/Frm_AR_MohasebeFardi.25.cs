@@ -225,14 +225,13 @@ TSharh2=@TSharh2, Avarez=@Avarez,Shart_T=@Shart_T  where Id = @Id and  code_dy=@
                     cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 
 
-                    try { cmd.ExecuteNonQuery(); }
-                    catch { }
+                    cmd.ExecuteNonQuery();
                     dgcount = 0;
                 }
 
                 // Detail rows are deleted and then written again rather than merged, so after
                 // saving the stored rows match the grid order.
-                SqlCommand cmdDelete = new SqlCommand(" delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='0' and  Id = @Id and  code_dy=@code_dy  ", Fensaro.set_data.con);
+                SqlCommand cmdDelete = new SqlCommand(" delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='20' and  Id = @Id and  code_dy=@code_dy  ", Fensaro.set_data.con);
                 cmdDelete.Parameters.AddWithValue("Id", id);
                 cmdDelete.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
                 cmdDelete.ExecuteNonQuery();
