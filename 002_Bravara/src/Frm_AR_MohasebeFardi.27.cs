@@ -111,7 +111,7 @@ namespace Bravara
                     // here, before the try block, so the exception reaches the caller.
                     Cmd.Parameters.AddWithValue("Avarez", TAvarez.Tag.ToString());
                     Cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-                    // The Id parameter is only added on insert. MaxId receives the typed Id or an
+                    // On insert, the Id parameter comes from MaxId. MaxId receives the typed Id or an
                     // empty string, and its result becomes the new key.
                     Cmd.Parameters.AddWithValue("Id", ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", TId23.Text.Trim(), ""));
 
@@ -123,7 +123,8 @@ namespace Bravara
                     // and descriptive columns are rewritten.
                     Cmd.CommandText = " update Table_AR_MohasebeFardiParvane set " +
                     " CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T " +
-                    "  where Noe=23 and Id = '" + ClsFunction.Val(TId23.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    "  where Noe=23 and Id = @Id and  code_dy='" + ClsFunction.code_dy + "'   ";
+                    Cmd.Parameters.AddWithValue("Id", TId23.Text.Trim());
 
                 }
 
@@ -173,7 +174,7 @@ namespace Bravara
                 Cmd.Parameters.AddWithValue("TMabGT", 0);
                 Cmd.Parameters.AddWithValue("Shart_T", comboTakhfif23.SelectedIndex.ToString());
 
-                // A failed insert or update is swallowed with no message. The form is then left
+                // A failed insert or update shows the error message. The form is then left
                 // unreset, with the data still filled in.
                 try
                 {
@@ -186,7 +187,10 @@ namespace Bravara
                     dgcount = 1;
                     Reset1();
                 }
-                catch { }
+                catch (Exception ex)
+                {
+                    FarsiMessageBox.MsgBox.ShowMessage(FarsiMessageBox.MsgBoxStyle.DefaultButton1, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                }
             }
         }
         /// <summary>
@@ -200,7 +204,7 @@ namespace Bravara
             try
             {
                 // Each branch ends in return, so only one Save routine runs per call. Exceptions
-                // from any of them are swallowed by the outer catch.
+                // from any of them are reported by the outer catch.
                 if (tabControl2.SelectedTabIndex == 1)
                 {
                     if (ChSaken2.Checked == false)
@@ -478,7 +482,10 @@ namespace Bravara
                 }
             }
 
-            catch { }
+            catch (Exception ex)
+            {
+                FarsiMessageBox.MsgBox.ShowMessage(FarsiMessageBox.MsgBoxStyle.DefaultButton1, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            }
         }
 
         /// <summary>
