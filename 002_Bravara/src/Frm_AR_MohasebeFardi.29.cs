@@ -463,15 +463,15 @@ namespace Bravara
             dgcount = 0;
 
             Reset1();
-            // The close is cancelled on every path, even when nothing is unsaved. The form object
-            // and its controls therefore survive, and the same instance can be shown again. This
-            // holds for every CloseReason, so a close requested from outside the form also ends in
-            // a hide here.
-            e.Cancel = true;
+            // A close asked for by the user is cancelled even when nothing is unsaved. The form object
+            // and its controls therefore survive, and the same instance can be shown again. Any
+            // other CloseReason, such as shutdown or application exit, lets the form close.
+            e.Cancel = e.CloseReason == CloseReason.UserClosing;
 
             // Hide only makes the form invisible and does not raise FormClosing again, so the
             // checks above do not run a second time here.
-            this.Hide();
+            if (e.Cancel)
+                this.Hide();
  
         }
     }
