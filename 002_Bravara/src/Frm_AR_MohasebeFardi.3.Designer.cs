@@ -59,7 +59,7 @@ public partial class Frm_AR_MohasebeFardi : Form
 			if (!TId10.Enabled)
 			{
 				selectCommand.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=10 and Id = @IdEdit and  code_dy=@code_dy   ";
-				selectCommand.Parameters.AddWithValue("IdEdit", ClsFunction.Val(TId10.Text.Trim()).ToString());
+				selectCommand.Parameters.AddWithValue("IdEdit", TId10.Text.Trim());
 				selectCommand.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 			}
 			selectCommand.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar10);
@@ -106,8 +106,9 @@ public partial class Frm_AR_MohasebeFardi : Form
 				dgcount = 1;
 				Reset1();
 			}
-			catch
+			catch (Exception ex)
 			{
+				FarsiMessageBox.MsgBox.ShowMessage(0, "خطا در ثبت اطلاعات" + Environment.NewLine + ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 			}
 		}
 	}
@@ -162,7 +163,7 @@ public partial class Frm_AR_MohasebeFardi : Form
 			if (!TId11.Enabled)
 			{
 				selectCommand.CommandText = "update Table_AR_MohasebeFardiParvane set CodeKhanevar=@CodeKhanevar, IdShaksh=@IdShaksh, IdZamin=@IdZamin, TShSabti=@TShSabti, TNameShakhash2=@TNameShakhash2, Co1_2=@Co1_2, TDate2=@TDate2, MohatPay=@MohatPay, TMasahatK=@TMasahatK, TArzeMabar=@TArzeMabar, CoZavabet=@CoZavabet, ChSaken2=@ChSaken2, TMsahatHamkaf=@TMsahatHamkaf, TAvarezHamkaf=@TAvarezHamkaf, TMsahatAval=@TMsahatAval,    TAvarezAval=@TAvarezAval, CoPishamadgiAval=@CoPishamadgiAval, TMsahatPAval=@TMsahatPAval, TAvarezPAval=@TAvarezPAval, TMsahatDovom=@TMsahatDovom, TAvarezDovom=@TAvarezDovom, CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash,             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T   where Noe=11 and Id = @IdEdit and  code_dy=@code_dy   ";
-				selectCommand.Parameters.AddWithValue("IdEdit", ClsFunction.Val(TId11.Text.Trim()).ToString());
+				selectCommand.Parameters.AddWithValue("IdEdit", TId11.Text.Trim());
 				selectCommand.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 			}
 			selectCommand.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar11);
@@ -209,8 +210,9 @@ public partial class Frm_AR_MohasebeFardi : Form
 				dgcount = 1;
 				Reset1();
 			}
-			catch
+			catch (Exception ex)
 			{
+				FarsiMessageBox.MsgBox.ShowMessage(0, "خطا در ثبت اطلاعات" + Environment.NewLine + ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 			}
 		}
 	}
