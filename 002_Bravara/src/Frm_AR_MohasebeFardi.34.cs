@@ -238,7 +238,7 @@ namespace Bravara
                                 num7 += Math.Round((num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(TArzeMabar)));
                             }
                         }
-                        else if ((ClsFunction.Val(TArzeMabar) >= ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim())) && (ClsFunction.Val(TArzeMabar) <= ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())))
+                        else
                         {
                             if (ClsFunction.code_dy.Substring(0, 2) == "26")
                             {
@@ -249,7 +249,7 @@ namespace Bravara
                                 num7 += Math.Round((num7 * ClsFunction.Val(table4.Rows[0]["TZaArzMabar2"].ToString().Trim())) * (-ClsFunction.Val(table4.Rows[0]["TAsArzMabar2"].ToString().Trim()) + ClsFunction.Val(table4.Rows[0]["TTaArzMabar2"].ToString().Trim())));
                             }
                         }
-                        // When the width falls in neither band, Mab is used unadjusted.
+                        // When the width falls in neither band, the full second-band surcharge is added.
                         array[num3] = num7.ToString();
                     }
                 }
