@@ -184,13 +184,15 @@ namespace Bravara
                     {
                         TAvarezAtash.Text = ClsFunction.Val(table.Rows[0][0].ToString()).ToString();
                     }
+                    else TAvarezAtash.Text = "0";
                 }
                 if (ClsFunction.code_dy.Substring(0, 2) == "04") TMabAvarez2.Text = ClsFunction.Val(TSumAvarez.Text.Trim()).ToString();
                 else TMabAvarez2.Text = (ClsFunction.Val(TSumAvarez.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz.Text.Trim()) + ClsFunction.Val(TAvarezAtash.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi.Text.Trim())).ToString();
                 TMabkol2.Text = (ClsFunction.Val(TMabAvarez2.Text.Trim()) - ClsFunction.Val(TMT2.Text)).ToString();
             }
-            catch
+            catch (Exception ex)
             {
+                FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
         }
         private void CoZavabet_KeyDown(object sender, KeyEventArgs e)
@@ -219,7 +221,7 @@ namespace Bravara
         {
             if ((e.KeyCode != Keys.Return) & (e.KeyCode != Keys.Down) & (e.KeyCode != Keys.Up))
             {
-                TSumAvarez.Text = "0";
+                if (TSumAvarez.Text.Trim() == "") TSumAvarez.Text = "0";
                 TMabAvarez2.Text = (ClsFunction.Val(TSumAvarez.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz.Text.Trim()) + ClsFunction.Val(TAvarezAtash.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi.Text.Trim())).ToString();
                 TMabkol2.Text = (ClsFunction.Val(TMabAvarez2.Text.Trim()) - ClsFunction.Val(TMT2.Text)).ToString();
             }
@@ -228,7 +230,7 @@ namespace Bravara
         {
             if ((e.KeyCode != Keys.Return) & (e.KeyCode != Keys.Down) & (e.KeyCode != Keys.Up))
             {
-                TSumAvarez.Text = "0";
+                if (TSumAvarez.Text.Trim() == "") TSumAvarez.Text = "0";
                 TMabAvarez2.Text = (ClsFunction.Val(TSumAvarez.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz.Text.Trim()) + ClsFunction.Val(TAvarezAtash.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi.Text.Trim())).ToString();
                 TMabkol2.Text = (ClsFunction.Val(TMabAvarez2.Text.Trim()) - ClsFunction.Val(TMT2.Text)).ToString();
             }
@@ -237,7 +239,7 @@ namespace Bravara
         {
             if ((e.KeyCode != Keys.Return) & (e.KeyCode != Keys.Down) & (e.KeyCode != Keys.Up))
             {
-                TSumAvarez.Text = "0";
+                if (TSumAvarez.Text.Trim() == "") TSumAvarez.Text = "0";
                 TMabAvarez2.Text = (ClsFunction.Val(TSumAvarez.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz.Text.Trim()) + ClsFunction.Val(TAvarezAtash.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi.Text.Trim())).ToString();
                 TMabkol2.Text = (ClsFunction.Val(TMabAvarez2.Text.Trim()) - ClsFunction.Val(TMT2.Text)).ToString();
             }
@@ -295,7 +297,7 @@ namespace Bravara
                 TMasahatK.Text = e.KeyChar.ToString();
                 TMasahatK.SelectionStart = TMasahatK.Text.Length;
             }
-            if (ClsFunction.Val(TMasahatK.Text.Trim() + e.KeyChar) > 1000000.0) e.Handled = true;
+            if (ClsFunction.Val(TMasahatK.Text.Remove(TMasahatK.SelectionStart, TMasahatK.SelectionLength).Insert(TMasahatK.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000.0) e.Handled = true;
             if (TMasahatK.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
             int dotIndex = TMasahatK.Text.Trim().IndexOf(".");
             string decimals = "";
