@@ -40,7 +40,7 @@ namespace Bravara
                     TArzeMabar.SelectionStart = TArzeMabar.Text.Length;
                 }
                 // Caps the entered frontage at 1,000,000.
-                if (ClsFunction.Val(TArzeMabar.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TArzeMabar.Text.Remove(TArzeMabar.SelectionStart, TArzeMabar.SelectionLength).Insert(TArzeMabar.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 // A second decimal point is refused.
                 if (TArzeMabar.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -105,7 +105,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez2.Text = "0";
+                if (TSumAvarez2.Text.Trim() == "") TSumAvarez2.Text = "0";
                 // Delay fee = round(sum × TMahT × TZaribGT / 100). Example: 1000 × 6 × 5 / 100 =
                 // 300.
                 TMabGT.Text = Math.Round(ClsFunction.Val(TSumAvarez2.Text.Trim()) * ClsFunction.Val(TMahT.Text) * ClsFunction.Val(TZaribGT.Text) / 100d, 0).ToString();
@@ -127,7 +127,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez2.Text = "0";
+                if (TSumAvarez2.Text.Trim() == "") TSumAvarez2.Text = "0";
                 TMabGT.Text = Math.Round(ClsFunction.Val(TSumAvarez2.Text.Trim()) * ClsFunction.Val(TMahT.Text) * ClsFunction.Val(TZaribGT.Text) / 100d, 0).ToString();
                 if (ClsFunction.Val(TMahT.Text) * 2d > ClsFunction.Val(TSumAvarez2.Text.Trim()))
                     TMabGT.Text = ClsFunction.Val(TSumAvarez2.Text.Trim()).ToString();
@@ -139,7 +139,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez2.Text = "0";
+                if (TSumAvarez2.Text.Trim() == "") TSumAvarez2.Text = "0";
                 TMabGT.Text = Math.Round(ClsFunction.Val(TSumAvarez2.Text.Trim()) * ClsFunction.Val(TMahT.Text) * ClsFunction.Val(TZaribGT.Text) / 100d, 0).ToString();
                 if (ClsFunction.Val(TMahT.Text) * 2d > ClsFunction.Val(TSumAvarez2.Text.Trim()))
                     TMabGT.Text = ClsFunction.Val(TSumAvarez2.Text.Trim()).ToString();
@@ -152,7 +152,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez2.Text = "0";
+                if (TSumAvarez2.Text.Trim() == "") TSumAvarez2.Text = "0";
                 TMabGT.Text = Math.Round(ClsFunction.Val(TSumAvarez2.Text.Trim()) * ClsFunction.Val(TMahT.Text) * ClsFunction.Val(TZaribGT.Text) / 100d, 0).ToString();
                 if (ClsFunction.Val(TMahT.Text) * 2d > ClsFunction.Val(TSumAvarez2.Text.Trim()))
                     TMabGT.Text = ClsFunction.Val(TSumAvarez2.Text.Trim()).ToString();
@@ -169,7 +169,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez3.Text = "0";
+                if (TSumAvarez3.Text.Trim() == "") TSumAvarez3.Text = "0";
                 // Renewal = round((sum + green + fire + expert) × TzaribTazdid / 100). Example:
                 // (1000 + 200 + 300 + 500) × 15 / 100 = 300.
                 TMabTajdid.Text = Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100d, 0).ToString();
@@ -184,7 +184,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez3.Text = "0";
+                if (TSumAvarez3.Text.Trim() == "") TSumAvarez3.Text = "0";
                 TMabTajdid.Text = Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100d, 0).ToString();
                 TMabAvarez4.Text = (ClsFunction.Val(TMabTajdid.Text) + ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())).ToString();
                 TMabkol4.Text = (ClsFunction.Val(TMabAvarez4.Text.Trim()) - ClsFunction.Val(TMT4.Text)).ToString();
@@ -194,7 +194,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez3.Text = "0";
+                if (TSumAvarez3.Text.Trim() == "") TSumAvarez3.Text = "0";
                 TMabTajdid.Text = Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100d, 0).ToString();
                 TMabAvarez4.Text = (ClsFunction.Val(TMabTajdid.Text) + ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())).ToString();
                 TMabkol4.Text = (ClsFunction.Val(TMabAvarez4.Text.Trim()) - ClsFunction.Val(TMT4.Text)).ToString();
@@ -204,7 +204,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez3.Text = "0";
+                if (TSumAvarez3.Text.Trim() == "") TSumAvarez3.Text = "0";
                 TMabTajdid.Text = Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100d, 0).ToString();
                 TMabAvarez4.Text = (ClsFunction.Val(TMabTajdid.Text) + ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())).ToString();
                 TMabkol4.Text = (ClsFunction.Val(TMabAvarez4.Text.Trim()) - ClsFunction.Val(TMT4.Text)).ToString();
@@ -214,7 +214,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Enter & e.KeyCode != Keys.Down & e.KeyCode != Keys.Up)
             {
-                TSumAvarez3.Text = "0";
+                if (TSumAvarez3.Text.Trim() == "") TSumAvarez3.Text = "0";
                 TMabTajdid.Text = Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100d, 0).ToString();
                 TMabAvarez4.Text = (ClsFunction.Val(TMabTajdid.Text) + ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())).ToString();
                 TMabkol4.Text = (ClsFunction.Val(TMabAvarez4.Text.Trim()) - ClsFunction.Val(TMT4.Text)).ToString();
