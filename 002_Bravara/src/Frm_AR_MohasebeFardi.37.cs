@@ -393,8 +393,10 @@ namespace Bravara
                 TMabkol3.Text = (ClsFunction.Val(TMabAvarez3.Text.Trim()) - ClsFunction.Val(TMT3.Text)).ToString();
 
             }
-            catch
+            catch (Exception ex)
             {
+                MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف",
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 
             }
         }
