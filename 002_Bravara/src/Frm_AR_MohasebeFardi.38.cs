@@ -252,10 +252,10 @@ namespace Bravara
                     // selects class 1.
                     if (Co1_4.SelectedIndex < 2) txtload += " and CoKA='0' "; else txtload += "  and CoKA='1'  ";
                     // Rows are sorted by upper area bound, so row 0 is the smallest band that
-                    // still covers the area. If no row matches, TAvarezAtash3 keeps its previous
-                    // text.
+                    // still covers the area. If no row matches, the fire charge is 0.
                     dataTable = ClsFunction.FunQry(false, "select TMabAt  from    Table_ER_ZarayebListAtash  where    code_dy='" + ClsFunction.code_dy + "' and IdZ='3'   " + txtload + "  ORDER BY TMasahatTaA   ");
                     if (dataTable.Rows.Count > 0) TAvarezAtash3.Text = ClsFunction.Val(dataTable.Rows[0][0].ToString()).ToString();
+                    else TAvarezAtash3.Text = "0";
                 }
                 TMabTajdid.Enabled = true;
 
@@ -281,7 +281,10 @@ namespace Bravara
                 }
 
             }
-            catch { }
+            catch (Exception ex)
+            {
+                MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            }
         }
 
         private void TSumAvarez3_TextChanged(object sender, EventArgs e)
@@ -322,7 +325,7 @@ namespace Bravara
         private void TzaribTazdid_KeyUp(object sender, KeyEventArgs e)
         {
             //jame avarez
-            TSumAvarez3.Text = "0";
+            TSumAvarez3.Text = ClsFunction.Val(TSumAvarez3.Text.Trim()).ToString();
             TMabTajdid.Text = (System.Math.Round((ClsFunction.Val(TSumAvarez3.Text.Trim())+ ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())) * ClsFunction.Val(TzaribTazdid.Text) / 100, 0)).ToString();
             // Here the levy amount is the renewal plus the full sum of the other charges, which is
             // not the same formula as the calculate button.
@@ -332,7 +335,7 @@ namespace Bravara
         private void TMabTajdid_KeyUp(object sender, KeyEventArgs e)
         {
             //jame avarez
-            TSumAvarez3.Text = "0";
+            TSumAvarez3.Text = ClsFunction.Val(TSumAvarez3.Text.Trim()).ToString();
             TMabAvarez4.Text = (ClsFunction.Val(TMabTajdid.Text) + ClsFunction.Val(TSumAvarez3.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz3.Text.Trim()) + ClsFunction.Val(TAvarezAtash3.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi3.Text.Trim())).ToString();
             TMabkol4.Text = (ClsFunction.Val(TMabAvarez4.Text.Trim()) - ClsFunction.Val(TMT4.Text)).ToString();
         }
@@ -389,17 +392,17 @@ namespace Bravara
         }
         private void TZaribGT_KeyPress(object sender, KeyPressEventArgs e)
         {
-            // The value is checked as it would read after the key is pressed, so digits that would
-            // push it above 50 are rejected. Control keys such as backspace go through the same
-            // check.
-            if (ClsFunction.Val(TZaribGT.Text.Trim() + e.KeyChar.ToString()) > 50)
+            // The value is checked as it would read with the key placed at the caret, so digits
+            // that would push it above 50 are rejected. Control keys such as backspace go through
+            // the same check.
+            if (ClsFunction.Val(TZaribGT.Text.Remove(TZaribGT.SelectionStart, TZaribGT.SelectionLength).Insert(TZaribGT.SelectionStart, e.KeyChar.ToString()).Trim()) > 50)
                 e.Handled = true;
         }
         private void TzaribTazdid_KeyPress(object sender, KeyPressEventArgs e)
         {
             // The renewal percentage is capped at 100 the same way, by checking the text as it
             // would be after the pressed key.
-            if (ClsFunction.Val(TzaribTazdid.Text.Trim() + e.KeyChar.ToString()) > 100)
+            if (ClsFunction.Val(TzaribTazdid.Text.Remove(TzaribTazdid.SelectionStart, TzaribTazdid.SelectionLength).Insert(TzaribTazdid.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
                 e.Handled = true;
         }
 
