@@ -53,7 +53,8 @@ namespace Bravara
         /// </summary>
         private void TZaribGT_KeyUp(object sender, System.Windows.Forms.KeyEventArgs e)
         {
-            TSumAvarez2.Text = "0";
+            if (TSumAvarez2.Text.Trim() == "")
+                TSumAvarez2.Text = "0";
             // TMabGT is the rounded percentage of TSumAvarez2 times TMahT, with TZaribGT as the
             // percent; for example 1000 × 50 × 20 / 100 gives 10000.
             TMabGT.Text = Math.Round(ClsFunction.Val(TSumAvarez2.Text.Trim()) * ClsFunction.Val(TMahT.Text) * ClsFunction.Val(TZaribGT.Text) / 100.0, 0).ToString();
@@ -93,9 +94,9 @@ namespace Bravara
                     TTolh.Text = e.KeyChar.ToString();
                     TTolh.SelectionStart = TTolh.Text.Length;
                 }
-                // The limit is tested as if the key were added at the end of the trimmed text, so
-                // "100000" followed by "1" is refused because 1000001 exceeds 1000000.
-                if (ClsFunction.Val(TTolh.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                // The limit is tested with the key placed at the caret, so "100000" followed by
+                // "1" is refused because 1000001 exceeds 1000000.
+                if (ClsFunction.Val(TTolh.Text.Remove(TTolh.SelectionStart, TTolh.SelectionLength).Insert(TTolh.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 // A second decimal point is refused so the text keeps one parseable fraction part.
                 if (TTolh.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -145,8 +146,8 @@ namespace Bravara
                     TArzh.Text = e.KeyChar.ToString();
                     TArzh.SelectionStart = TArzh.Text.Length;
                 }
-                // The value is tested as if the key were appended at the end.
-                if (ClsFunction.Val(TArzh.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                // The value is tested with the key placed at the caret.
+                if (ClsFunction.Val(TArzh.Text.Remove(TArzh.SelectionStart, TArzh.SelectionLength).Insert(TArzh.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 if (TArzh.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
@@ -192,7 +193,7 @@ namespace Bravara
                     TZekhamath.Text = e.KeyChar.ToString();
                     TZekhamath.SelectionStart = TZekhamath.Text.Length;
                 }
-                if (ClsFunction.Val(TZekhamath.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TZekhamath.Text.Remove(TZekhamath.SelectionStart, TZekhamath.SelectionLength).Insert(TZekhamath.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 if (TZekhamath.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
@@ -244,7 +245,7 @@ namespace Bravara
                 }
                 // Checked after a possible select-all replacement, so it tests the new text
                 // together with the key.
-                if (ClsFunction.Val(TMMokab.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMMokab.Text.Remove(TMMokab.SelectionStart, TMMokab.SelectionLength).Insert(TMMokab.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMMokab.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -294,7 +295,7 @@ namespace Bravara
                     TMTon.Text = e.KeyChar.ToString();
                     TMTon.SelectionStart = TMTon.Text.Length;
                 }
-                if (ClsFunction.Val(TMTon.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMTon.Text.Remove(TMTon.SelectionStart, TMTon.SelectionLength).Insert(TMTon.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMTon.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -345,7 +346,7 @@ namespace Bravara
                     TMabTon.Text = e.KeyChar.ToString();
                     TMabTon.SelectionStart = TMabTon.Text.Length;
                 }
-                if (ClsFunction.Val(TMabTon.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMabTon.Text.Remove(TMabTon.SelectionStart, TMabTon.SelectionLength).Insert(TMabTon.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMabTon.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -394,7 +395,7 @@ namespace Bravara
                     TMArse.Text = e.KeyChar.ToString();
                     TMArse.SelectionStart = TMArse.Text.Length;
                 }
-                if (ClsFunction.Val(TMArse.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMArse.Text.Remove(TMArse.SelectionStart, TMArse.SelectionLength).Insert(TMArse.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMArse.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -443,7 +444,7 @@ namespace Bravara
                     TMasAyan.Text = e.KeyChar.ToString();
                     TMasAyan.SelectionStart = TMasAyan.Text.Length;
                 }
-                if (ClsFunction.Val(TMasAyan.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMasAyan.Text.Remove(TMasAyan.SelectionStart, TMasAyan.SelectionLength).Insert(TMasAyan.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMasAyan.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -492,7 +493,7 @@ namespace Bravara
                     TMST.Text = e.KeyChar.ToString();
                     TMST.SelectionStart = TMST.Text.Length;
                 }
-                if (ClsFunction.Val(TMST.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMST.Text.Remove(TMST.SelectionStart, TMST.SelectionLength).Insert(TMST.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMST.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -541,7 +542,7 @@ namespace Bravara
                     TMSF.Text = e.KeyChar.ToString();
                     TMSF.SelectionStart = TMSF.Text.Length;
                 }
-                if (ClsFunction.Val(TMSF.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMSF.Text.Remove(TMSF.SelectionStart, TMSF.SelectionLength).Insert(TMSF.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMSF.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -590,7 +591,7 @@ namespace Bravara
                     TMsV.Text = e.KeyChar.ToString();
                     TMsV.SelectionStart = TMsV.Text.Length;
                 }
-                if (ClsFunction.Val(TMsV.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMsV.Text.Remove(TMsV.SelectionStart, TMsV.SelectionLength).Insert(TMsV.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMsV.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -639,7 +640,7 @@ namespace Bravara
                     TArzG.Text = e.KeyChar.ToString();
                     TArzG.SelectionStart = TArzG.Text.Length;
                 }
-                if (ClsFunction.Val(TArzG.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TArzG.Text.Remove(TArzG.SelectionStart, TArzG.SelectionLength).Insert(TArzG.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TArzG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -688,7 +689,7 @@ namespace Bravara
                     TTolG.Text = e.KeyChar.ToString();
                     TTolG.SelectionStart = TTolG.Text.Length;
                 }
-                if (ClsFunction.Val(TTolG.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TTolG.Text.Remove(TTolG.SelectionStart, TTolG.SelectionLength).Insert(TTolG.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TTolG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -737,7 +738,7 @@ namespace Bravara
                     TMsG.Text = e.KeyChar.ToString();
                     TMsG.SelectionStart = TMsG.Text.Length;
                 }
-                if (ClsFunction.Val(TMsG.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMsG.Text.Remove(TMsG.SelectionStart, TMsG.SelectionLength).Insert(TMsG.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMsG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -786,7 +787,7 @@ namespace Bravara
                     TArzD.Text = e.KeyChar.ToString();
                     TArzD.SelectionStart = TArzD.Text.Length;
                 }
-                if (ClsFunction.Val(TArzD.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TArzD.Text.Remove(TArzD.SelectionStart, TArzD.SelectionLength).Insert(TArzD.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TArzD.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -835,7 +836,7 @@ namespace Bravara
                     TZirBana.Text = e.KeyChar.ToString();
                     TZirBana.SelectionStart = TZirBana.Text.Length;
                 }
-                if (ClsFunction.Val(TZirBana.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TZirBana.Text.Remove(TZirBana.SelectionStart, TZirBana.SelectionLength).Insert(TZirBana.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TZirBana.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
@@ -885,7 +886,7 @@ namespace Bravara
                     TMasahatK3.Text = e.KeyChar.ToString();
                     TMasahatK3.SelectionStart = TMasahatK3.Text.Length;
                 }
-                if (ClsFunction.Val(TMasahatK3.Text.Trim() + e.KeyChar.ToString()) > 1000000)
+                if (ClsFunction.Val(TMasahatK3.Text.Remove(TMasahatK3.SelectionStart, TMasahatK3.SelectionLength).Insert(TMasahatK3.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
 
                 if (TMasahatK3.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
