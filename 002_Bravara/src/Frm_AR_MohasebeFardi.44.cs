@@ -202,6 +202,8 @@ namespace Bravara
 
                     comboTakhfif20.Enabled = true;
                     comboTakhfif20.SelectedIndex = 3;
+                    BtnMohasebe20.Enabled = true;
+                    BtnDel20.Enabled = true;
                     BtnMohasebe2.Enabled = true;
                     buttonX1.Enabled = true;
                     TNameShakhash20.Enabled = true;
@@ -239,8 +241,8 @@ namespace Bravara
             }
         }
         /// <summary>
-        /// Prices every grid row and fills in the totals. Any exception is swallowed, so a failed
-        /// lookup or a bad number simply leaves the fields partly updated.
+        /// Prices every grid row and fills in the totals. Any exception, such as a failed lookup
+        /// or a bad number, is shown to the user in a message.
         /// </summary>
         private void BtnMohasebe20_Click(object sender, EventArgs e)
         {
@@ -317,16 +319,17 @@ namespace Bravara
                 if (Co1_20.SelectedIndex < 2) filter2 += " and CoKA='0' ";
                 else filter2 += "  and CoKA='1'  ";
                 dtat = ClsFunction.FunQry(false, "select TMabAt  from    Table_ER_ZarayebListAtash  where    code_dy='" + ClsFunction.code_dy + "' and IdZ='3'   " + filter2 + "  ORDER BY TMasahatTaA   ");
-                // If no fire band matches, the fire field keeps whatever value it already had.
+                // If no fire band matches, the fire fee is 0.
                 if (dtat.Rows.Count > 0) TAvarezAtash20.Text = ClsFunction.Val(dtat.Rows[0][0].ToString()).ToString();
+                else TAvarezAtash20.Text = "0";
                 // Total levy = category sum + green space + fire + expert fee.
                 TMabAvarez20.Text = (ClsFunction.Val(TSumAvarez20.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz20.Text.Trim()) + ClsFunction.Val(TAvarezAtash20.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi20.Text.Trim())).ToString();
                 // Amount payable = total levy − discount (TMT20). An empty discount field counts
                 // as 0.
                 TMabkol20.Text = (ClsFunction.Val(TMabAvarez20.Text.Trim()) - ClsFunction.Val(TMT20.Text)).ToString();
             }
-            catch
-            { }
+            catch (Exception ex)
+            { FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign); }
         }
         private void dataGridView5_CellEndEdit(object sender, DataGridViewCellEventArgs e)
         {
