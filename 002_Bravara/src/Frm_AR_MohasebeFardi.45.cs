@@ -32,9 +32,8 @@ namespace Bravara
         /// </summary>
         private void BtnMohasebe21_Click(object sender, EventArgs e)
         {
-            // Any exception here, whether from a query, a null Tag or the insert, is swallowed by
-            // the empty catch. The form then shows no message, and any fields already written keep
-            // their partial values.
+            // Any exception here, whether from a query, a null Tag or the insert, is caught below.
+            // The form then shows the error message and clears the result fields.
             try
             {
 
@@ -285,8 +284,11 @@ namespace Bravara
                     EditButton.Enabled = false;
                 }
             }
-            catch
+            catch (Exception ex)
             {
+                TMabAvarez21.Text = "";
+                TMabkol21.Text = "";
+                FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK,MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
         }
        
