@@ -63,10 +63,10 @@ namespace Bravara
                     Idkhanevade = dtr.Rows[0]["CodeKhanevar"].ToString();
                     MablaghOr.Text = dtr.Rows[dtr.Rows.Count - 1]["TMabGT"].ToString();
                     TimeOr.Text = dtr.Rows[dtr.Rows.Count - 1]["TMsahatHamkaf"].ToString();
-                    // A second query replaces dtr, without the fee-type filter, to fetch the
+                    // A second query replaces dtr, with the same filters, to fetch the
                     // building-type name for TMasahatK. Everything read from dtr after this line,
-                    // including Shart_T, comes from this wider result.
-                    dtr = ClsFunction.FunQry(false, "  select  *,(select top(1) Name from Table_EP_Tarif where  Id=Table_AR_MohasebeFardiParvane.TMasahatK and FormName='نوع ساختمان') as NameSakhtemanTag   from Table_AR_MohasebeFardiParvane  where   Noe='21' and   Id='" + QuoteSqlLiteral(TId21.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                    // including Shart_T, comes from this result.
+                    dtr = ClsFunction.FunQry(false, "  select  *,(select top(1) Name from Table_EP_Tarif where  Id=Table_AR_MohasebeFardiParvane.TMasahatK and FormName='نوع ساختمان') as NameSakhtemanTag   from Table_AR_MohasebeFardiParvane  where   Noe='21' and   Id='" + QuoteSqlLiteral(TId21.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "' and Avarez='" + TAvarez.Tag.ToString() + "' ");
                     if (dtr.Rows.Count > 0)
                     {
                         TNSOr.Text = dtr.Rows[dtr.Rows.Count - 1]["NameSakhtemanTag"].ToString();
