@@ -288,7 +288,7 @@ namespace Bravara
                 //مخدوم پروانه کسب
                 if (arrEn.Contains("ParvaneKasb1"))
                 {
-                    queryParvane = " select ('" + IdMohasebe + "') as IdMohasebe,('" + ClsFunction.code_dy + "') as code_dy,ROW_NUMBER() over(order by Id) + '" + maxid + "'  as Id ,ROW_NUMBER() over(order by Id) + '" + IdGabz + "'  as IdGabz ,-1 as CodeZamin,Id as Name,CodeKhanevar as LastName,(cast (CodeKhanevar as nvarchar(10))+ cast (Id as nvarchar(10))) as Code, Sarparast,Name As NameTag , LastName  As LastNameTag , CodeMelli As CodeMelliTag,Address  as AddressTag,IdParvane as CodeAmKh,0 as CodeAmOm from   View_Khanevar_Parvane where NOT EXISTS (select Id from  Table_AR_Mohasebe_ZirList  where IdMohasebe='" + IdMohasebe + "' and  code_dy='" + ClsFunction.code_dy + "' and CodeZamin='-1' and Table_AR_Mohasebe_ZirList.CodeAmKh=View_Khanevar_Parvane.IdParvane and Table_AR_Mohasebe_ZirList.IdKanevar=View_Khanevar_Parvane.CodeKhanevar and Table_AR_Mohasebe_ZirList.IdAfrad=View_Khanevar_Parvane.Id  )";
+                    queryParvane = " select ('" + IdMohasebe + "') as IdMohasebe,('" + ClsFunction.code_dy + "') as code_dy,ROW_NUMBER() over(order by Id) + '" + maxid + "'  as Id ,ROW_NUMBER() over(order by Id) + '" + IdGabz + "'  as IdGabz ,-1 as CodeZamin,Id as Name,CodeKhanevar as LastName,(cast (CodeKhanevar as nvarchar(10))+ cast (Id as nvarchar(10))) as Code, Sarparast,Name As NameTag , LastName  As LastNameTag , CodeMelli As CodeMelliTag,Address  as AddressTag,IdParvane as CodeAmKh,0 as CodeAmOm from   View_Khanevar_Parvane where NOT EXISTS (select Id from  Table_AR_Mohasebe_ZirList  where IdMohasebe='" + IdMohasebe + "' and  code_dy='" + ClsFunction.code_dy + "' and CodeZamin='-1' and Table_AR_Mohasebe_ZirList.CodeAmKh=View_Khanevar_Parvane.IdParvane and Table_AR_Mohasebe_ZirList.IdKanevar=View_Khanevar_Parvane.CodeKhanevar and Table_AR_Mohasebe_ZirList.IdAfrad=View_Khanevar_Parvane.Id  ) and code_dy='" + ClsFunction.code_dy + "'";
 
                 }
                 //کاربري عمومي
@@ -495,6 +495,17 @@ namespace Bravara
                         dtnew.Columns.Add("Moavaghe");
                         dtnew.Columns.Add("Takhfif");
                         dtnew.Columns.Add("FishDaryaft");
+                        foreach (DataRow row in dtnew.Rows)
+                        {
+                            row["DateDaryaft"] = "";
+                            row["IdSalMali"] = ClsFunction.IdSalmali.ToString();
+                            row["MablaghAvarez"] = "0";
+                            row["BedehiGabli"] = "0";
+                            row["TalabGabli"] = "0";
+                            row["Moavaghe"] = "0";
+                            row["Takhfif"] = "0";
+                            row["FishDaryaft"] = "";
+                        }
 
                         dtnew.Columns[4].ColumnName = "CodeZamin";
                         dtnew.Columns[5].ColumnName = "IdAfrad";
