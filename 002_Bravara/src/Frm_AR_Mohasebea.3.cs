@@ -110,7 +110,7 @@ namespace Bravara
                 {
                     string sqlndk = "select CodeAvarezNahve,FormulEn,(select MabnayeMohasebe from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy=@code_dy) as MabnayeMohasebe" +
                     ",(select DateEjra from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy=@code_dy) as dateEjra " +
-                    ",(select DateEtebar from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy=@code_dy) as dateEtebar from Table_AR_M_Avarez_Formul where CodeAvarez=@Avarez and code_dy=@code_dy and CodeAvarezNahve in (select Id from Table_AR_M_Avarez_nahvemohasebe where CodeAvarez=@AvarezMohasebe and (( DateEjra<=@TarikhAz ) or(DateEjra>=@TarikhAz and DateEjra<=@TarikhTa)) and code_dy=@code_dy and CodeAvarez=@Avarez) ";
+                    ",(select DateEtebar from Table_AR_M_Avarez_nahvemohasebe where Id=Table_AR_M_Avarez_Formul.CodeAvarezNahve and CodeAvarez=Table_AR_M_Avarez_Formul.CodeAvarez and code_dy=@code_dy) as dateEtebar from Table_AR_M_Avarez_Formul where CodeAvarez=@Avarez and code_dy=@code_dy and CodeAvarezNahve in (select Id from Table_AR_M_Avarez_nahvemohasebe where CodeAvarez=@AvarezMohasebe and (( DateEjra<=@TarikhAz ) or(DateEjra>=@TarikhAz and DateEjra<=@TarikhTa)) and code_dy=@code_dy and CodeAvarez=@Avarez) order by dateEjra ";
                    
                     var dts = FunQryParams(sqlndk,
                         new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)),
@@ -236,12 +236,20 @@ namespace Bravara
             // The unpriced rows are deleted here before the bulk copy writes the in-memory rows
             // back. Reversing these two steps would leave the database holding both the old rows
             // and the new ones with the same Ids.
-            FunQryParams("delete from Table_AR_Mohasebe_ZirList where IdMohasebe=@IdMohasebe and MablaghAvarez='0' and code_dy=@code_dy ",
-                new SqlParameter("@IdMohasebe", TId.Text.Trim()),
-                new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)));
+            using (SqlConnection cn = new SqlConnection(Fensaro.set_data.constring))
+            {
+            cn.Open();
+            using (SqlTransaction tr = cn.BeginTransaction())
+            {
+            using (SqlCommand cmd = new SqlCommand("delete from Table_AR_Mohasebe_ZirList where IdMohasebe=@IdMohasebe and MablaghAvarez='0' and code_dy=@code_dy ", cn, tr))
+            {
+                cmd.Parameters.Add(new SqlParameter("@IdMohasebe", TId.Text.Trim()));
+                cmd.Parameters.Add(new SqlParameter("@code_dy", Convert.ToString(ClsFunction.code_dy)));
+                cmd.ExecuteNonQuery();
+            }
                 // KeepIdentity writes each row back with the Id it was read with, so references to
                 // those Ids stay valid.
-                using (SqlBulkCopy s = new SqlBulkCopy(Fensaro.set_data.constring, SqlBulkCopyOptions.KeepIdentity))
+                using (SqlBulkCopy s = new SqlBulkCopy(cn, SqlBulkCopyOptions.KeepIdentity, tr))
                 {
                     foreach (DataColumn c in dtbulkUpdate.Columns)
                     {
@@ -256,6 +264,9 @@ namespace Bravara
                     s.DestinationTableName = " Table_AR_Mohasebe_ZirList";
                     s.WriteToServer(dtbulkUpdate);
                 }
+                tr.Commit();
+            }
+            }
         }
 
         /// <summary>
