@@ -113,17 +113,13 @@ namespace Bravara
                                     masahatzamin = System.Convert.ToDecimal(dt.Rows[0]["Masahat"].ToString());
                                 }
                             }
-                            // This check runs after the forward one and overwrites its result.
-                            // Whichever neighbour check applies last sets masahatzamin.
+                            // This check runs after the forward one and can only set the area to 1.
+                            // A 1 set by the forward check is kept.
                             if ((i - 2) > -1)
                             {
                                 string esmeFormul = listBox1.Items[i - 2].ToString().Trim() + listBox1.Items[i - 1].ToString().Trim() + listBox1.Items[i].ToString().Trim();
                                 if (esmeFormul.Trim() == "AMoamelati1*Zamin1")
                                     masahatzamin = 1;
-                                else
-                                {
-                                    masahatzamin = System.Convert.ToDecimal(dt.Rows[0]["Masahat"].ToString());
-                                }
                             }
 
                             // In a formula made only of multiplications with more than three
@@ -279,10 +275,6 @@ namespace Bravara
                                 string esmeFormul = listBox1.Items[i - 2].ToString().Trim() + listBox1.Items[i - 1].ToString().Trim() + listBox1.Items[i].ToString().Trim();
                                 if (esmeFormul.Trim() == "AMoamelati1*AmKhosusi1")
                                     masahatzamin = 1;
-                                else
-                                {
-                                    masahatzamin = System.Convert.ToDecimal(dt.Rows[0]["MasahatArseZ"].ToString());
-                                }
                             }
 
                             if (!listBox1.Items.Contains("+") &&
