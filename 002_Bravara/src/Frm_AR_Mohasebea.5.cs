@@ -61,8 +61,7 @@ namespace Bravara
 
 
             }
-            // The seasonal basis reads its dates from the form fields, not from the parameters
-            // passed in.
+            // The seasonal basis reads its dates from the parameters passed in.
             if (MabnayeMohasebe == "فصلی")
             {
                 string TarikhShoro;
@@ -80,8 +79,8 @@ namespace Bravara
                 DefTa = 0;
                 MohMohasebeAz = 0;
                 sal_fasl = 0;
-                TarikhShoro = TAzDate.Text;
-                TarikhDate = TTaDate.Text;
+                TarikhShoro = DateShoro;
+                TarikhDate = Datepayan;
 
                 var FarazSaleTahvielBargozariMojadadMali25 = ClsFunction.Val(TarikhShoro.Substring(0, 4));
                 var FarazSaleMohasebeAz25 = ClsFunction.Val(TarikhDate.Substring(0, 4));
@@ -102,7 +101,7 @@ namespace Bravara
 
                 }
 
-                TarikhDate = TTarikhTa;
+                TarikhDate = Datepayan;
                 if (FarazSaleMohasebeAz25 > FarazSaleTahvielBargozariMojadadMali25) TarikhShoro = TarikhDate.Substring(0, 4) + "/01/01";
 
                 MohasebeDef = MohasebeDef + MohasebeZaribFasl(TarikhShoro, TarikhDate) + (sal_fasl * 4);
@@ -165,7 +164,7 @@ namespace Bravara
                 // Picks schedules that started on or before the range start, or that start inside
                 // the range. The loop below reads only the last row returned and breaks after the
                 // first matching case.
-                dt4 = ClsFunction.FunQry(false, " select Id,Mablagh, MabnayeMohasebe,DateEjra,DateEtebar  from Table_AR_M_Avarez_nahvemohasebe where CodeAvarez='" + SqlText(TName.Tag) + "' and code_dy='" + ClsFunction.code_dy + "' and( (  DateEjra<='" + SqlText(TTarikhAz) + "' ) or(DateEjra>='" + SqlText(TTarikhAz) + "' and DateEjra<='" + SqlText(TTarikhTa) + "')) and code_dy='" + ClsFunction.code_dy + "' and CodeAvarez='" + SqlText(TName.Tag) + "' ");
+                dt4 = ClsFunction.FunQry(false, " select Id,Mablagh, MabnayeMohasebe,DateEjra,DateEtebar  from Table_AR_M_Avarez_nahvemohasebe where CodeAvarez='" + SqlText(TName.Tag) + "' and code_dy='" + ClsFunction.code_dy + "' and( (  DateEjra<='" + SqlText(TTarikhAz) + "' ) or(DateEjra>='" + SqlText(TTarikhAz) + "' and DateEjra<='" + SqlText(TTarikhTa) + "')) and code_dy='" + ClsFunction.code_dy + "' and CodeAvarez='" + SqlText(TName.Tag) + "' order by DateEjra, Id ");
                 if (dt4.Rows.Count > 0)
                 {
                     for (int i = 0; i <= dt4.Rows.Count - 1; i++)
@@ -185,7 +184,7 @@ namespace Bravara
                                 TTarikhAz = "";
                                 break;
                             }
-                            if (System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEjra"].ToString())) <= System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhAz)) && System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEtebar"].ToString())) <= System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhTa)) && System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEtebar"].ToString())) > System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhAz)))
+                            if (System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEjra"].ToString())) <= System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhAz)) && System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEtebar"].ToString())) <= System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhTa)) && System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(dt4.Rows[dt4.Rows.Count - 1]["dateEtebar"].ToString())) >= System.Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TTarikhAz)))
                             {
                                 MohasebeZirMablaghsabet(dt4.Rows[dt4.Rows.Count - 1]["MabnayeMohasebe"].ToString(), dt4.Rows[dt4.Rows.Count - 1]["Mablagh"].ToString(), TTarikhAz, dt4.Rows[dt4.Rows.Count - 1]["dateEtebar"].ToString());
                                 TTarikhTa = "";
