@@ -184,7 +184,12 @@ namespace Bravara
                     }
                 }
             }
-            catch { }
+            catch (Exception ex)
+            {
+                MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف",
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                DgRiz.CancelCurrentEdit();
+            }
         }
         /// <summary>
         /// Does nothing when cell 0 of the current row is empty. Declining the prompt only moves
