@@ -590,9 +590,14 @@ namespace Bravara
         public void EditZirList()
         {
             DataTable dt = new DataTable();
-            // The Flag='1' rows are read into dt but dt is not used afterwards. This method always
-            // asks and then sets Flag on all rows of the run given by ListMohasebe.
+            // If any row of the run given by ListMohasebe already has Flag='1', it is counted as
+            // open elsewhere and editing is refused. Otherwise this asks and then sets Flag on all rows.
             dt = ClsFunction.FunQry(false, "select Id from Table_AR_Mohasebe_ZirList where   Flag = '1' and code_dy='" + ClsFunction.code_dy + "' and   IdMohasebe='" + ListMohasebe + "'");
+            if (dt.Rows.Count > 0)
+            {
+                FarsiMessageBox.MsgBox.ShowMessage(0, "کد مورد نظر توسط کاربر دیگری باز شده است ", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                return;
+            }
             System.Windows.Forms.DialogResult result;
             result = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهیداطلاعات فوق اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             if (result != System.Windows.Forms.DialogResult.Yes)
