@@ -141,6 +141,7 @@ namespace Bravara
 
 
             }
+            if (Dg.RowCount == 0) return;
             if (Dg.GetRow(0).Cells[3].Value.ToString() != "") TDate = Dg.GetRow(0).Cells[3].Value.ToString();
             if (Dg.GetRow(0).Cells[7].Value.ToString() != "") TDatePay = Dg.GetRow(0).Cells[7].Value.ToString();
 
