@@ -76,6 +76,7 @@ namespace Bravara
                 
                 catch (Exception ex)
                 {
+                    FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     return;
 
                 }
