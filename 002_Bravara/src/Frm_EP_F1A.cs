@@ -84,8 +84,10 @@ namespace Bravara
                 if (formtype==22)
                     dt = ClsFunction.FunQry(false, "select Id,Name from Table_EP_Tarif where FormName=N'" + ClsFunction.toPersianSQL("نوع ساختمان") + "' and Gheyrefaal='0'" + " and code_dy='" + ClsFunction.code_dy + "' and ( Name like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Ayan.TIdSakhteman.Text.Trim()).Replace("'", "''") + "%' or Id like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Ayan.TIdSakhteman.Text.Trim()).Replace("'", "''") + "%') order by Id");
 
-                if (formtype == 222 || formtype == 223)
-                    dt = ClsFunction.FunQry(false, "select Id,Name from Table_EP_Tarif where FormName=N'" + ClsFunction.toPersianSQL("انواع ادوات") + "' and Gheyrefaal='0'" + " and code_dy='" + ClsFunction.code_dy + "' and ( Name like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Ayan.TIdSakhteman.Text.Trim()).Replace("'", "''") + "%' or Id like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Ayan.TIdSakhteman.Text.Trim()).Replace("'", "''") + "%') order by Id");
+                if (formtype == 222)
+                    dt = ClsFunction.FunQry(false, "select Id,Name from Table_EP_Tarif where FormName=N'" + ClsFunction.toPersianSQL("انواع ادوات") + "' and Gheyrefaal='0'" + " and code_dy='" + ClsFunction.code_dy + "' and ( Name like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Arse_Darsad.IdM.Text.Trim()).Replace("'", "''") + "%' or Id like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Am_Arse_Darsad.IdM.Text.Trim()).Replace("'", "''") + "%') order by Id");
+                if (formtype == 223)
+                    dt = ClsFunction.FunQry(false, "select Id,Name from Table_EP_Tarif where FormName=N'" + ClsFunction.toPersianSQL("انواع ادوات") + "' and Gheyrefaal='0'" + " and code_dy='" + ClsFunction.code_dy + "' and ( Name like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_MohasebeFardi.TNoeM.Text.Trim()).Replace("'", "''") + "%' or Id like N'%" + ClsFunction.toPersianSQL(Classfrm.SFrm_AR_MohasebeFardi.TNoeM.Text.Trim()).Replace("'", "''") + "%') order by Id");
 
                 try
                 {
