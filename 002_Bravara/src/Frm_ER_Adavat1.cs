@@ -664,8 +664,9 @@ namespace Bravara
                     string path = savelocation;
                     CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), path);
                 }
-                catch (Exception)
+                catch (Exception ex)
                 {
+                    FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "خطا در ایجاد فایل اکسل: " + ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     return;
                 }
    
