@@ -214,11 +214,11 @@ namespace Bravara
                     if (result == DialogResult.Yes)
                     {
 
-                        ClsFunction.FunQry(false, " update Table_ER_Khanevar set Saken = '" + ChSaken.Checked + "', Phone = '" + SqlText(TPhone.Text.Trim()) + "', Flag = '0', Khiaban = N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "', Kuche = N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "' ,Pelak=N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "', CodePosti='" + SqlText(TCodePosti.Text.Trim()) + "' ,Address = N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "' where Id = '" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' ");
-
                         DataTable dtt = new DataTable();
 
                         dtt = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and Flag='0'");
+
+                        ClsFunction.FunQry(false, " update Table_ER_Khanevar set Saken = '" + ChSaken.Checked + "', Phone = '" + SqlText(TPhone.Text.Trim()) + "', Flag = '0', Khiaban = N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "', Kuche = N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "' ,Pelak=N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "', CodePosti='" + SqlText(TCodePosti.Text.Trim()) + "' ,Address = N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "' where Id = '" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' ");
                         if (dtt.Rows.Count > 0)
                         {
                             Sharh_Save_Delete();
@@ -435,7 +435,7 @@ namespace Bravara
                     Classfrm.SForm_ER_Khanevar_Afrad.CodeKhanevar = 0;
                     ClsFunction.FunQry(false, "delete from Table_ER_Khanevar_Afrad where CodeKhanevar='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
                     ClsFunction.FunQry(false, "delete from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
-                    ClsFunction.FunQry(false, "delete from Table_P_zamayem where code_dy='" + ClsFunction.code_dy + "' and FrmName=N'" + ClsFunction.toPersianSQL("مشخصات افراد خانواده")+"' and CodeRadif like N'%"+SqlText(TId.Text.Trim())+"/%'");
+                    ClsFunction.FunQry(false, "delete from Table_P_zamayem where code_dy='" + ClsFunction.code_dy + "' and FrmName=N'" + ClsFunction.toPersianSQL("مشخصات افراد خانواده")+"' and CodeRadif like N'"+SqlText(TId.Text.Trim())+"/%'");
                     Sharh_Save_Delete();
 
                     ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second, "حذف", "دهیاری", this.Text.Trim(), "کد:" + TId.Text.Trim()+","+ShartHazf, "");
@@ -678,6 +678,7 @@ namespace Bravara
                 s1 = s1 + "آدرس:" + TAddress.Text.Trim() + ",";
             if (ChSaken.Checked == true)
                 s1 = s1 + "ساکن روستا:بله";           
+            ShartHazf = s1;
         }
 
         private void TPhone_TextChanged(object sender, EventArgs e)
@@ -830,7 +831,7 @@ namespace Bravara
             if (OpenFileDialog1.ShowDialog() == System.Windows.Forms.DialogResult.OK)
             {
                 string connectionstring;
-                connectionstring = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'";
+                connectionstring = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='" + (OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) ? "Excel 12.0 Xml" : "Excel 8.0") + "; IMEX=1; HDR=YES'";
                 DataTable dt = new DataTable();
                 OleDbDataAdapter ex = new OleDbDataAdapter("Select * From [Sheet1$]", connectionstring);
                 try
