@@ -255,7 +255,7 @@ namespace Bravara
             {
 
                 DataTable dtcode = new DataTable();
-                dtcode = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar_Afrad where Id<>'" + SqlText(TId.Text.Trim()) + "' and CodeMelli='" + SqlText(TCodemelli.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                dtcode = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar_Afrad where not (Id='" + SqlText(TId.Text.Trim()) + "' and CodeKhanevar='" + CodeKhanevar.ToString().Trim() + "') and CodeMelli='" + SqlText(TCodemelli.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
                 if (dtcode.Rows.Count > 0)
                 {
                     FarsiMessageBox.MsgBox.ShowMessage(0, "کد ملی قبلا ثبت شده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
