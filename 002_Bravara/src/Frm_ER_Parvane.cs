@@ -1348,6 +1348,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
         {
             if (e.KeyCode == Keys.F1)
             {
+                if (TId.Enabled == false) ClsFunction.FunQry(false, "update Table_ER_Parvane set Flag='0' where Id='" + SqlText(TId.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "'");
                 calriro.set_narmafzar.NoeMali = 3;
                 calriro.set_data.NoeBarname = "Dehyari";
                 calriro.set_data.Lode();
@@ -1357,6 +1358,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
 
         private void ButtonX5_Click(object sender, System.EventArgs e)
         {
+            if (TId.Enabled == false) ClsFunction.FunQry(false, "update Table_ER_Parvane set Flag='0' where Id='" + SqlText(TId.Text.Trim()) + "' and  code_dy='" + ClsFunction.code_dy + "'");
             calriro.set_narmafzar.NoeMali = 3;
             calriro.set_data.NoeBarname = "Dehyari";
             calriro.set_data.Lode();
