@@ -503,6 +503,8 @@ namespace Bravara
                     {
                         if (Convert.ToBoolean(Dg.GetRow(i).Cells[3].Value))
                         {
+                          try
+                          {
                             Bravara.mesapak.api.ISmsService ss = new Bravara.mesapak.api.ISmsService();
                             string[] recId = ss.SendMessage(set_data.TelSms, set_data.RamzSms, set_data.NameSms, new string[] { Dg.GetRow(i).Cells[2].Value.ToString().Trim() }, RSms.Text.Trim() + " لغو=11", 1);
                             // A returned id shorter than 4 characters counts as a failed send.
@@ -533,6 +535,8 @@ namespace Bravara
                                 dp.ExecuteNonQuery();
 
                             }
+                          }
+                          catch { gg = false; }
                         }
                     }
                 }
@@ -544,6 +548,7 @@ namespace Bravara
             }
             catch
             {
+                FarsiMessageBox.MsgBox.ShowMessage(0, "ارسال پیام به طور کامل انجام نشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
         }
 
