@@ -1042,7 +1042,7 @@ namespace Bravara
         {
             decimal masahat = ReadMasahat();
             idafradForZamayem = ClsFunction.MaxId("Table_ER_Zamin", TId.Text.Trim(), "");
-            ClsFunction.FunQry(false, "insert into Table_ER_Zamin(Id,code_dy,Sharh,Masahat,Address,Shomal,Jonub,Sharg,Gharb,NoeZamin,Karbari,Chah,Sanad,Flag,Name,LastName,CodeBoluk,CodeZirBoluk) values ('"
+            ClsFunction.FunQry(false, "insert into Table_ER_Zamin(Id,code_dy,Sharh,Masahat,Address,Shomal,Jonub,Sharg,Gharb,NoeZamin,Karbari,Chah,Sanad,Flag,Name,LastName,CodeBoluk,CodeZirBoluk,ShPelak,Bakh,Gatae,Hoze) values ('"
                 + idafradForZamayem + "','"
                 + ClsFunction.code_dy.ToString().Trim() + "',N'"
                 + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "',N'"
@@ -1059,7 +1059,11 @@ namespace Bravara
                 + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',N'"
                 + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "','"
                 + SqlText(TIdboluk.Text.Trim()) + "','"
-                + SqlText(TIdZirBoluk.Text.Trim()) + "')");
+                + SqlText(TIdZirBoluk.Text.Trim()) + "','"
+                + SqlText(ShPelak.Text.Trim()) + "','"
+                + SqlText(Bakh.Text.Trim()) + "','"
+                + SqlText(Gatae.Text.Trim()) + "','"
+                + SqlText(Hoze.Text.Trim()) + "')");
             TId.Text = idafradForZamayem;
             TId.Enabled = false;
             Chchah.Enabled = true;
@@ -1081,6 +1085,10 @@ namespace Bravara
             DeleteButton.Enabled = true;
             NewButton.Enabled = false;
             EditButton.Enabled = false;
+            ShPelak.Enabled = true;
+            Bakh.Enabled = true;
+            Gatae.Enabled = true;
+            Hoze.Enabled = true;
             Miritor.set_data.CodeRadif = TId.Text.Trim();
             Miritor.set_data.HasId = true;
             Miritor.set_data.HasRecordInDb = true;
