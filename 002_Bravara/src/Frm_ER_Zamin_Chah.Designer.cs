@@ -189,7 +189,7 @@ private void InitializeComponent()
     this.TDateHafrP.Border.Class = "TextBoxBorder";
     this.TDateHafrP.FocusHighlightColor = System.Drawing.Color.FromArgb(255, 255, 192);
     this.TDateHafrP.Location = new System.Drawing.Point(299, 13);
-    this.TDateHafrP.MaxLength = 3;
+    this.TDateHafrP.MaxLength = 10;
     this.TDateHafrP.Name = "TDateHafrP";
     this.TDateHafrP.NoeEjbariAll = fensaro.NoeEjbariAll.TextBoxX;
     this.TDateHafrP.Size = new System.Drawing.Size(135, 20);
