@@ -169,9 +169,9 @@ namespace Bravara
                 }
                 if (DeleteButton.Enabled)
                 {
-                    ClsFunction.FunQry(false, " update  Table_ER_Zamin_Chah set DateHafr='" + SqlText(TDateHafr.Text.Trim()) + "',DateHafrP='" + SqlText(TDateHafrP.Text.Trim()) + "',Omg='" + SqlText(TOmg.Text.Trim()) +
-                          "',OmgP='" + SqlText(TOmgP.Text.Trim()) + "',Makan='" + SqlText(TMakan.Text.Trim()) + "',Sharh='" + SqlText(TSharh.Text.Trim()) + "',GheyreFaal='" + ChGheyrefaal.Checked + 
-                          "',Parvane='" + ChParvane.Checked + "',SharhP='" + SqlText(TSharhP.Text.Trim()) + "',ShParvane='" + SqlText(TShParvane.Text.Trim()) + "',PayanKar='" + ChPayankar.Checked +
+                    ClsFunction.FunQry(false, " update  Table_ER_Zamin_Chah set DateHafr='" + SqlText(TDateHafr.Text.Trim()) + "',DateHafrP=N'" + SqlText(ClsFunction.toPersianSQL(TDateHafrP.Text.Trim())) + "',Omg='" + SqlText(TOmg.Text.Trim()) +
+                          "',OmgP='" + SqlText(TOmgP.Text.Trim()) + "',Makan=N'" + SqlText(ClsFunction.toPersianSQL(TMakan.Text.Trim())) + "',Sharh=N'" + SqlText(ClsFunction.toPersianSQL(TSharh.Text.Trim())) + "',GheyreFaal='" + ChGheyrefaal.Checked + 
+                          "',Parvane='" + ChParvane.Checked + "',SharhP=N'" + SqlText(ClsFunction.toPersianSQL(TSharhP.Text.Trim())) + "',ShParvane=N'" + SqlText(ClsFunction.toPersianSQL(TShParvane.Text.Trim())) + "',PayanKar='" + ChPayankar.Checked +
                           "',Flag='0' where CodeZamin='" + CodeZamin.ToString().Trim() + "' and code_dy='" + ClsFunction.code_dy + "'");
                     // dtr still holds the row as loaded before editing. Dgshow() at the end of
                     // Save reloads dtr, so this comparison must run before that call. Only fields
