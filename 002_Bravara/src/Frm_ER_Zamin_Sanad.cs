@@ -215,7 +215,8 @@ namespace Bravara
             }
 
 
-            dgshow();
+            if (CodeZamin != 0)
+                dgshow();
             this.TLastName.Focus();
         }
 
@@ -1025,7 +1026,7 @@ namespace Bravara
                     {
                         int h = TMizanMalekiat.Text.IndexOf('.');
                         if (h == 0)
-                            TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(1, 1);
+                            TMizanMalekiat.Text = "0." + TMizanMalekiat.Text.Substring(1, 1);
                         if (h == 1)
                             TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1);
                     }
