@@ -172,7 +172,7 @@ namespace Bravara
 
 
 
-            dt = ClsFunction.FunQry(false, "select *,NameShakhs+ ' ' + FamiliShakhs as Name,N'نمایش' as a,N'نمایش' as b,N'نمایش' as c from H_Table_ParvaneForm where   Noe = N'" + Noe + "' and  NameForm = N'" + comboBox1.Text.Trim() + "' and code_dy='" + ClsFunction.code_dy + "'  order by Id");
+            dt = ClsFunction.FunQry(false, "select *,NameShakhs+ ' ' + FamiliShakhs as Name,N'نمایش' as a,N'نمایش' as b,N'نمایش' as c from H_Table_ParvaneForm where   Noe = N'" + Noe + "' and  NameForm = N'" + ClsFunction.toPersianSQL(comboBox1.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'  order by Id");
             
             try
             {
@@ -531,7 +531,7 @@ namespace Bravara
             {
 
                 
-                   ClsFunction.FunQry(false, "delete from H_Table_ParvaneForm  where   Noe = N'" + Noe + "' and  Id='" + SqlText(TId.Text.Trim()) + "' and   Noe = N'" + Noe + "' and  NameForm = N'" + SqlText(comboBox1.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                   ClsFunction.FunQry(false, "delete from H_Table_ParvaneForm  where   Noe = N'" + Noe + "' and  Id='" + SqlText(TId.Text.Trim()) + "' and   Noe = N'" + Noe + "' and  NameForm = N'" + ClsFunction.toPersianSQL(comboBox1.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
              
                 ClsFunction.FunQry(false, "delete from Table_P_zamayem  where CodeRadif='" + SqlText(TId.Text.Trim()) + "' and  FrmName = N'" + SqlText(comboBox1.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 
