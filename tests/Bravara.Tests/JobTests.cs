@@ -596,6 +596,50 @@ public partial class JobTests
         Assert.Equal(new[] { "ارزش ساختمان 1403 اسکلت بتنی 3000000", "ارزش ساختمان 1403 اسکلت فلزی 2500000" },
             Rows("select a.Name, t.Name, d.Mablagh from Table_AR_Am_Ayan_Daftarche d join Table_AR_Am_Ayan a on a.Id=d.CodeArzesh and a.code_dy=d.code_dy join Table_EP_Tarif t on t.Id=d.NoeSakhteman and t.code_dy=d.code_dy and t.FormName=N'نوع ساختمان' where d.code_dy=@p0 order by d.Id", RegisteredVillage.CodeDy));
     }
+
+    // J9: a building permit levy's list, and two coefficients of it, the second from a later
+    // date: declined at the question, it leaves the first open-ended.
+    [Fact]
+    public void DecliningALaterPermitCoefficientKeepsTheEarlierOneOpen()
+    {
+        InMain(main =>
+        {
+            Command(main, "buttonCommand53");
+            var form = Tab<Frm_AR_Am_Arse_Darsad1>(main);
+            Field<ComboBox>(form, "Co1").SelectedIndex = 1;
+            Type(form, "TName", "عوارض پروانه ساختمان مسکونی");
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            DoubleClickRow(form, "Dg", Field<Janus.Windows.GridEX.GridEX>(form, "Dg").RowCount - 1);
+            foreach (var (from, answer) in new[] { ("1409/01/01", DialogResult.Yes), ("1410/01/01", DialogResult.No) })
+            {
+                foreach (string box in new[] { "ZTH", "ZTA", "ZTD", "ZPB", "ZPS" }) Type(form, box, "10");
+                Type(form, "DateAs", from);
+                Answering(answer, () => Click(form, "SaveButton"));
+            }
+        });
+        Assert.Equal(new[] { "1409/01/01 " }, Rows("select DateAs, DateTa from Table_ER_ZarayebParvane where code_dy=@p0", RegisteredVillage.CodeDy));
+    }
+
+    // J9: a fence levy's list whose name is longer than the title holds opens with the name's first
+    // 50 characters as its title.
+    [Fact]
+    public void ALongListNameIsCutToFiftyCharactersInTheTitle()
+    {
+        string name = "عوارض صدور مجوز حصار کشی و دیوار کشی برای املاک مسکونی و تجاری";
+        InMain(main =>
+        {
+            Command(main, "buttonCommand53");
+            var form = Tab<Frm_AR_Am_Arse_Darsad1>(main);
+            Field<ComboBox>(form, "Co1").SelectedIndex = 0;
+            Type(form, "TName", name);
+            Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
+            var grid = Field<Janus.Windows.GridEX.GridEX>(form, "Dg");
+            grid.Row = grid.RowCount - 1;
+            Invoke(form, "Dg_MouseDown", null, null);
+            DoubleClickRow(form, "Dg", grid.RowCount - 1);
+            Assert.Equal("نام :" + name.Substring(0, 50), Field<ToolStripLabel>(form, "TitleLabel").Text);
+        });
+    }
 }
 
 public partial class JobTests
