@@ -202,10 +202,9 @@ namespace Bravara
                     TDT5.SelectionStart = TDT5.Text.Length;
                 }
                
-                // The new key is tested as if appended at the end of the text, wherever the caret
-                // is. For example, "10" followed by "5" reads as 105 and is refused, while "10"
-                // followed by "0" gives 100 and is allowed.
-                if (ClsFunction.Val(TDT5.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                // The new key is tested where the caret places it. For example, "10" followed by "5"
+                // reads as 105 and is refused, while "10" followed by "0" gives 100 and is allowed.
+                if (ClsFunction.Val(TDT5.Text.Remove(TDT5.SelectionStart, TDT5.SelectionLength).Insert(TDT5.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 // A second decimal point is refused, so the text holds at most one point.
                 if (TDT5.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
@@ -249,7 +248,7 @@ namespace Bravara
                     TDT6.SelectionStart = TDT6.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT6.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT6.Text.Remove(TDT6.SelectionStart, TDT6.SelectionLength).Insert(TDT6.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT6.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT6.Text.Trim().IndexOf(".");
@@ -279,7 +278,7 @@ namespace Bravara
                     TDT7.SelectionStart = TDT7.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT7.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT7.Text.Remove(TDT7.SelectionStart, TDT7.SelectionLength).Insert(TDT7.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT7.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT7.Text.Trim().IndexOf(".");
@@ -309,7 +308,7 @@ namespace Bravara
                     TDT8.SelectionStart = TDT8.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT8.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT8.Text.Remove(TDT8.SelectionStart, TDT8.SelectionLength).Insert(TDT8.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT8.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT8.Text.Trim().IndexOf(".");
@@ -339,7 +338,7 @@ namespace Bravara
                     TDT9.SelectionStart = TDT9.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT9.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT9.Text.Remove(TDT9.SelectionStart, TDT9.SelectionLength).Insert(TDT9.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT9.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT9.Text.Trim().IndexOf(".");
@@ -368,7 +367,7 @@ namespace Bravara
                     TDT10.SelectionStart = TDT10.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT10.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT10.Text.Remove(TDT10.SelectionStart, TDT10.SelectionLength).Insert(TDT10.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT10.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT10.Text.Trim().IndexOf(".");
@@ -398,7 +397,7 @@ namespace Bravara
                     TDT11.SelectionStart = TDT11.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT11.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT11.Text.Remove(TDT11.SelectionStart, TDT11.SelectionLength).Insert(TDT11.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT11.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT11.Text.Trim().IndexOf(".");
@@ -429,7 +428,7 @@ namespace Bravara
                     TDT12.SelectionStart = TDT12.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT12.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT12.Text.Remove(TDT12.SelectionStart, TDT12.SelectionLength).Insert(TDT12.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT12.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT12.Text.Trim().IndexOf(".");
@@ -459,7 +458,7 @@ namespace Bravara
                     TDT13.SelectionStart = TDT13.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT13.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT13.Text.Remove(TDT13.SelectionStart, TDT13.SelectionLength).Insert(TDT13.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT13.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT13.Text.Trim().IndexOf(".");
@@ -489,7 +488,7 @@ namespace Bravara
                     TDT14.SelectionStart = TDT14.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT14.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT14.Text.Remove(TDT14.SelectionStart, TDT14.SelectionLength).Insert(TDT14.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT14.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT14.Text.Trim().IndexOf(".");
@@ -520,7 +519,7 @@ namespace Bravara
                     TDT15.SelectionStart = TDT15.Text.Length;
                 }
                
-                if (ClsFunction.Val(TDT15.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                if (ClsFunction.Val(TDT15.Text.Remove(TDT15.SelectionStart, TDT15.SelectionLength).Insert(TDT15.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 if (TDT15.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
                 int NoghtaLocation = TDT15.Text.Trim().IndexOf(".");
