@@ -555,7 +555,7 @@ namespace Bravara
                     TDT.Text = e.KeyChar.ToString();
                     TDT.SelectionStart = TDT.Text.Length;
                 }
-                if (ClsFunction.Val(TDT.Text.Trim() + e.KeyChar.ToString()) > 100)
+                if (ClsFunction.Val(TDT.Text.Remove(TDT.SelectionStart, TDT.SelectionLength).Insert(TDT.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
                     e.Handled = true;
                 if (TDT.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
