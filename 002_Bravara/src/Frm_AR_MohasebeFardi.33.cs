@@ -302,7 +302,7 @@ namespace Bravara
 				
 				// Rejects any key that would push the value above 100 percent; e.g. "10" followed
 				// by "5" gives 105 and is dropped.
-				if (ClsFunction.Val((TDT2.Text.Trim() + e.KeyChar.ToString())) > 100)
+				if (ClsFunction.Val(TDT2.Text.Remove(TDT2.SelectionStart, TDT2.SelectionLength).Insert(TDT2.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
 					e.Handled = true;
 
 				// Only one decimal point is allowed.
