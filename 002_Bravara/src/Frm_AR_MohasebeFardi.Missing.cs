@@ -254,7 +254,7 @@ namespace Bravara
 				
 				// Rejects any key that would push the value above 100 percent; e.g. "10" followed
 				// by "5" gives 105 and is dropped.
-				if (ClsFunction.Val((TDT3.Text.Trim() + e.KeyChar.ToString())) > 100)
+				if (ClsFunction.Val(TDT3.Text.Remove(TDT3.SelectionStart, TDT3.SelectionLength).Insert(TDT3.SelectionStart, e.KeyChar.ToString()).Trim()) > 100)
 					e.Handled = true;
 
 				// Only one decimal point is allowed.
@@ -290,10 +290,9 @@ namespace Bravara
                     TDT4.SelectionStart = TDT4.Text.Length;
                 }
                
-                // The new key is tested as if appended at the end of the text, wherever the caret
-                // is. For example, "10" followed by "5" reads as 105 and is refused, while "10"
-                // followed by "0" gives 100 and is allowed.
-                if (ClsFunction.Val(TDT4.Text.Trim() + e.KeyChar.ToString()) > 100) e.Handled = true;
+                // The new key is tested where the caret places it. For example, "10" followed by "5"
+                // reads as 105 and is refused, while "10" followed by "0" gives 100 and is allowed.
+                if (ClsFunction.Val(TDT4.Text.Remove(TDT4.SelectionStart, TDT4.SelectionLength).Insert(TDT4.SelectionStart, e.KeyChar.ToString()).Trim()) > 100) e.Handled = true;
                 // A second decimal point is refused, so the text holds at most one point.
                 if (TDT4.Text.Trim().IndexOf(".") > -1 && e.KeyChar.ToString() == ".") e.Handled = true;
 
