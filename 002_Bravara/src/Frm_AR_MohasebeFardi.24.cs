@@ -214,8 +214,8 @@ namespace Bravara
                     Comm.Parameters.AddWithValue("Shart_T", comboTakhfif18.SelectedIndex.ToString());                  
 
                     // Sharh_Save_Delete, clearing its text, and Reset1 run only after the command
-                    // succeeds. If the command throws, nothing after it runs and the form keeps
-                    // its entries.
+                    // succeeds. If the command throws, its error is shown, nothing after it runs
+                    // and the form keeps its entries.
                     try
                     {
                         Comm.ExecuteNonQuery();
@@ -228,8 +228,9 @@ namespace Bravara
                         dgcount = 1;
                         Reset1();
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     }
                 }
                 else
@@ -321,10 +322,7 @@ namespace Bravara
                   "CoPishamadgiDovom=@CoPishamadgiDovom, TMsahatPDovom=@TMsahatPDovom, TAvarezPDovom=@TAvarezPDovom, TSumAvarez=@TSumAvarez, TAvarezFazayeSabz=@TAvarezFazayeSabz, TAvarezAtash=@TAvarezAtash," +
                   "             TAvarezKarshenasi=@TAvarezKarshenasi, TMabAvarez2=@TMabAvarez2, TDT2=@TDT2, TMT2=@TMT2, TMabkol2=@TMabkol2, TSharh2=@TSharh2,TZaribGT=@TZaribGT,TMabGT=@TMabGT,Shart_T=@Shart_T  where Noe=19 and " +
                   "Id = @Id and  code_dy=@code_dy   ";
-                        // The key is the typed Id passed through Val and converted back to text.
-                        // It matches only if the stored Id has that same numeric text form; for
-                        // example, a typed "0012" would look for "12" if Val parses it as 12.
-                        Comm.Parameters.AddWithValue("Id", ClsFunction.Val(TId19.Text.Trim()).ToString());
+                        Comm.Parameters.AddWithValue("Id", TId19.Text.Trim());
                         Comm.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 
                     }
@@ -386,8 +384,9 @@ namespace Bravara
 
                         Reset1();
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        FarsiMessageBox.MsgBox.ShowMessage(0, ex.Message, "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     }
                 }
                 else
