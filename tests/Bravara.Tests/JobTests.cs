@@ -767,7 +767,8 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J19: two council meetings through the new-meeting window; the meetings list shows them and opens one.
+    // J19: two council meetings through the new-meeting window; the meetings list shows them and opens one,
+    // whose date is then changed.
     [Fact]
     public void MeetingsAreHeldAndListed()
     {
@@ -786,8 +787,15 @@ public partial class JobTests
             var grid = Field<Janus.Windows.GridEX.GridEX>(list, "Dg");
             Assert.Equal(new[] { "1403/04/01 بودجه سال", "1403/05/01 آسفالت معابر" },
                 Enumerable.Range(0, grid.RowCount).Select(i => grid.GetRow(i).Cells[1].Value + " " + grid.GetRow(i).Cells[2].Value).ToArray());
-            InDialog(() => DoubleClickRow(list, "Dg", 1), meeting => Assert.Equal("آسفالت معابر", Field<Control>(meeting, "OnvanJs").Text));
+            InDialog(() => DoubleClickRow(list, "Dg", 1), meeting =>
+            {
+                Assert.Equal("آسفالت معابر", Field<Control>(meeting, "OnvanJs").Text);
+                // The meeting is put off: its date is changed and saved again.
+                Type(meeting, "DateJs", "1403/05/15");
+                Answering(DialogResult.Yes, () => Click(meeting, "SaveToolStripButton"));
+            });
         });
+        Assert.Equal(new[] { "1403/04/01 بودجه سال", "1403/05/15 آسفالت معابر" }, Rows("select DateJs, OnvanJs from H_Table_Jalase where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 }
 
