@@ -97,6 +97,8 @@ public partial class JobTests
         DataTable afrad = Sql("select CodeKhanevar, Name, LastName, CodeMelli, Sarparast, Nesbat from Table_ER_Khanevar_Afrad where code_dy=@p0 order by CodeKhanevar, Id", RegisteredVillage.CodeDy);
         Assert.Equal(new[] { "1 علی رضایی 0499370899 True 1", "1 زهرا رضایی 0012345678 False 2", "2 حسن کریمی 0076543210 True 1" },
             afrad.Rows.Cast<DataRow>().Select(r => string.Join(" ", r.ItemArray.Select(x => x.ToString().Trim()))).ToArray());
+        // The activity log tells what was saved: the household's code and its address.
+        Assert.Contains(Rows("select Sharh from Table_Amalkard where code_dy=@p0 and Amal=N'ثبت'", RegisteredVillage.CodeDy), s => s.StartsWith("کد:2,") && s.Contains("آدرس:کوچه باغ,"));
     }
 }
 
