@@ -460,10 +460,10 @@ namespace Bravara
         private void TAvarezFazayeSabz20_KeyUp(object sender, KeyEventArgs e)
         {
             // Arrow and Enter keys are ignored, so moving between fields does not recompute.
-            // TSumAvarez20 is reset to 0 and the total becomes green space + fire + expert fees.
+            // An empty TSumAvarez20 becomes 0, and the total is it + green space + fire + expert fees.
             if (!(e.KeyCode == Keys.Return) & !(e.KeyCode == Keys.Down) & !(e.KeyCode == Keys.Up))
             {
-                TSumAvarez20.Text = "0";
+                if (TSumAvarez20.Text.Trim() == "") TSumAvarez20.Text = "0";
                 TMabAvarez20.Text = (ClsFunction.Val(TSumAvarez20.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz20.Text.Trim()) + ClsFunction.Val(TAvarezAtash20.Text.Trim())+ ClsFunction.Val(TAvarezKarshenasi20.Text.Trim())).ToString();
                 TMabkol20.Text = (ClsFunction.Val(TMabAvarez20.Text.Trim()) - ClsFunction.Val(TMT20.Text)).ToString();
             }
@@ -474,7 +474,7 @@ namespace Bravara
 
             if (!(e.KeyCode == Keys.Return) & !(e.KeyCode == Keys.Down) & !(e.KeyCode == Keys.Up))
             {
-                TSumAvarez20.Text = "0";
+                if (TSumAvarez20.Text.Trim() == "") TSumAvarez20.Text = "0";
                 TMabAvarez20.Text = (ClsFunction.Val(TSumAvarez20.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz20.Text.Trim()) + ClsFunction.Val(TAvarezAtash20.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi20.Text.Trim())).ToString();
                 TMabkol20.Text = (ClsFunction.Val(TMabAvarez20.Text.Trim()) - ClsFunction.Val(TMT20.Text)).ToString();
             }
@@ -484,7 +484,7 @@ namespace Bravara
 
             if (!(e.KeyCode == Keys.Return) & !(e.KeyCode == Keys.Down) & !(e.KeyCode == Keys.Up))
             {
-                TSumAvarez20.Text = "0";
+                if (TSumAvarez20.Text.Trim() == "") TSumAvarez20.Text = "0";
                 TMabAvarez20.Text = (ClsFunction.Val(TSumAvarez20.Text.Trim()) + ClsFunction.Val(TAvarezFazayeSabz20.Text.Trim()) + ClsFunction.Val(TAvarezAtash20.Text.Trim()) + ClsFunction.Val(TAvarezKarshenasi20.Text.Trim())).ToString();
                 TMabkol20.Text = (ClsFunction.Val(TMabAvarez20.Text.Trim()) - ClsFunction.Val(TMT20.Text)).ToString();
             }
@@ -544,9 +544,9 @@ namespace Bravara
                 }
 
 
-                // The check runs on the text plus the new key, so "100000" followed by "1"
-                // (1,000,001) is refused.
-                if (ClsFunction.Val(TMasahatK20.Text.Trim() + e.KeyChar) > 1000000)
+                // The check runs on the text with the new key placed at the caret, so "100000"
+                // followed by "1" (1,000,001) is refused.
+                if (ClsFunction.Val(TMasahatK20.Text.Remove(TMasahatK20.SelectionStart, TMasahatK20.SelectionLength).Insert(TMasahatK20.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 if (TMasahatK20.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
@@ -587,7 +587,7 @@ namespace Bravara
                 }
 
 
-                if (ClsFunction.Val(TArzeMabar20.Text.Trim() + e.KeyChar) > 1000000)
+                if (ClsFunction.Val(TArzeMabar20.Text.Remove(TArzeMabar20.SelectionStart, TArzeMabar20.SelectionLength).Insert(TArzeMabar20.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000)
                     e.Handled = true;
                 if (TArzeMabar20.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
