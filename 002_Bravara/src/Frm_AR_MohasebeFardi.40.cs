@@ -33,7 +33,7 @@ namespace Bravara
                 TArzeMabar3.SelectionStart = (TArzeMabar3.Text.Length);
             }
             // The value the key would produce may not go above 1000000.
-            if (ClsFunction.Val(TArzeMabar3.Text.Trim() + e.KeyChar) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TArzeMabar3.Text.Remove(TArzeMabar3.SelectionStart, TArzeMabar3.SelectionLength).Insert(TArzeMabar3.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             // Only one decimal point is allowed.
             if (TArzeMabar3.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
             int s = TArzeMabar3.Text.Trim().IndexOf(".");
@@ -64,7 +64,7 @@ namespace Bravara
                 TMasahatK2.Text = e.KeyChar.ToString();
                 TMasahatK2.SelectionStart = (TMasahatK2.Text.Length);
             }
-            if (ClsFunction.Val(TMasahatK2.Text.Trim() + e.KeyChar) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TMasahatK2.Text.Remove(TMasahatK2.SelectionStart, TMasahatK2.SelectionLength).Insert(TMasahatK2.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TMasahatK2.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
             int s = TMasahatK2.Text.Trim().IndexOf(".");
             string P = "";
@@ -91,7 +91,7 @@ namespace Bravara
                 TArzeMabar2.Text = e.KeyChar.ToString();
                 TArzeMabar2.SelectionStart = (TArzeMabar2.Text.Length);
             }
-            if (ClsFunction.Val(TArzeMabar2.Text.Trim() + e.KeyChar) > 1000000) e.Handled = true;
+            if (ClsFunction.Val(TArzeMabar2.Text.Remove(TArzeMabar2.SelectionStart, TArzeMabar2.SelectionLength).Insert(TArzeMabar2.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TArzeMabar2.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
             int s = TArzeMabar2.Text.Trim().IndexOf(".");
             string P = "";
@@ -134,7 +134,7 @@ namespace Bravara
             }
 
             // The value is a percentage, so it may not go above 100.
-            if (ClsFunction.Val(TDarsadAzaf.Text.ToString() + e.KeyChar.ToString()) > 100) { e.Handled = true; }
+            if (ClsFunction.Val(TDarsadAzaf.Text.Remove(TDarsadAzaf.SelectionStart, TDarsadAzaf.SelectionLength).Insert(TDarsadAzaf.SelectionStart, e.KeyChar.ToString())) > 100) { e.Handled = true; }
         }
 
 
