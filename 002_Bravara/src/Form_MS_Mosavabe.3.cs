@@ -299,29 +299,29 @@ namespace Bravara
 
         private void SaatS2_KeyPress(object sender, KeyPressEventArgs e)
         {
-            // The key is rejected when the text with the key appended is above 60. The exception
-            // is exactly two characters selected, since those are being replaced. "6" then "1"
-            // gives 61 and is refused; 60 itself is accepted.
-            if (ClsFunction.Val(SaatS2.Text.Trim() + e.KeyChar.ToString()) > 60 & SaatS2.SelectedText.Length != 2)
+            // The key is rejected when the text with the key placed at the caret is above 60. The
+            // exception is exactly two characters selected, since those are being replaced. "6"
+            // then "1" gives 61 and is refused; 60 itself is accepted.
+            if (ClsFunction.Val(SaatS2.Text.Remove(SaatS2.SelectionStart, SaatS2.SelectionLength).Insert(SaatS2.SelectionStart, e.KeyChar.ToString()).Trim()) > 60 & SaatS2.SelectedText.Length != 2)
                 e.Handled = true;
         }
 
         private void SaatS1_KeyPress(object sender, KeyPressEventArgs e)
         {
             // Same check as the minutes field, with an upper limit of 24.
-            if (ClsFunction.Val(SaatS1.Text.Trim() + e.KeyChar.ToString()) > 24 & SaatS1.SelectedText.Length != 2)
+            if (ClsFunction.Val(SaatS1.Text.Remove(SaatS1.SelectionStart, SaatS1.SelectionLength).Insert(SaatS1.SelectionStart, e.KeyChar.ToString()).Trim()) > 24 & SaatS1.SelectedText.Length != 2)
                 e.Handled = true;
         }
 
         private void SaatP2_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (ClsFunction.Val(SaatP2.Text.Trim() + e.KeyChar.ToString()) > 60 & SaatP2.SelectedText.Length != 2)
+            if (ClsFunction.Val(SaatP2.Text.Remove(SaatP2.SelectionStart, SaatP2.SelectionLength).Insert(SaatP2.SelectionStart, e.KeyChar.ToString()).Trim()) > 60 & SaatP2.SelectedText.Length != 2)
                 e.Handled = true;
         }
 
         private void SaatP1_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (ClsFunction.Val(SaatP1.Text.Trim() + e.KeyChar.ToString()) > 24 & SaatP1.SelectedText.Length != 2)
+            if (ClsFunction.Val(SaatP1.Text.Remove(SaatP1.SelectionStart, SaatP1.SelectionLength).Insert(SaatP1.SelectionStart, e.KeyChar.ToString()).Trim()) > 24 & SaatP1.SelectedText.Length != 2)
                 e.Handled = true;
         }
 
