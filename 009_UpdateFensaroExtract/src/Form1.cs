@@ -74,9 +74,9 @@ namespace UpdateFensaroExtract
                    int i=1;
                     foreach (var Line in File.ReadAllLines(path + "\\setting.ini"))
                     {
-                        if (i == 1) NameSever = Line.ToString().Trim(); 
-                        if (i == 2) DataBase = Line.ToString().Trim();
-                        if (i == 3) chekeSelected = Line.ToString().Trim(); i++;
+                        if (i == 1) NameSever = Line.Trim(); 
+                        if (i == 2) DataBase = Line.Trim();
+                        if (i == 3) chekeSelected = Line.Trim(); i++;
                     }
                 }
                 catch
