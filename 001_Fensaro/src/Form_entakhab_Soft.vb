@@ -64,9 +64,9 @@ Public Class Form_entakhab_Soft
             ' designer's AddRange order.
             DataGridView1.Columns(0).DataPropertyName = "name"
             DataGridView1.Columns(1).DataPropertyName = "e"
-            Dim abc As New DataGridViewCellStyle
-            abc.BackColor = Color.WhiteSmoke
-            Me.DataGridView1.AlternatingRowsDefaultCellStyle = abc
+            Dim alternateRows As New DataGridViewCellStyle
+            alternateRows.BackColor = Color.WhiteSmoke
+            Me.DataGridView1.AlternatingRowsDefaultCellStyle = alternateRows
             Try
                 Me.DataGridView1.CurrentCell = Nothing
             Catch ex As Exception
