@@ -35,7 +35,7 @@ Partial Public Class Frm_vorod
             cmdInsert.CommandText = " insert into Soft_Version  (version) values(@version)  "
             ' AddWithValue with a String sends an nvarchar parameter, so the version is stored as
             ' text. Later reads compare it through Val or trimmed string equality.
-            cmdInsert.Parameters.AddWithValue("@version", CType("1403008", String))
+            cmdInsert.Parameters.AddWithValue("@version", "1403008")
 
             Try
                 ' Any exception here, including one from a connection that is not open, is
@@ -79,7 +79,7 @@ Partial Public Class Frm_vorod
             ' value, higher or lower, falls through to the ungated schema steps. Trim lets "
             ' 1403008 " match, but "1403008.0" does not, even though Val gives both the same
             ' number.
-            If Trim(CType(tb_version.Rows(0).Item(0).ToString, String)) = "1403008" Then
+            If Trim(tb_version.Rows(0).Item(0).ToString) = "1403008" Then
                 Exit Sub
             End If
         End If
