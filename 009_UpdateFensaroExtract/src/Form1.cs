@@ -43,7 +43,7 @@ namespace UpdateFensaroExtract
 
         public void ExtractFileToDirectory(string zipFileName, string extractPath)
         {
-            string GuidFileName = ""; string ExtractPath = "";
+            string UpdateFileName = ""; string ProgramFilePath = "";
             string pathCurrentDirectory = Directory.GetCurrentDirectory();
             try
             {
@@ -62,9 +62,9 @@ namespace UpdateFensaroExtract
                     string[] fileName = Directory.GetFiles(extractPath);
                     foreach (var f in fileName)
                     {
-                        GuidFileName = Path.GetFileName(f);
-                        ExtractPath = Path.Combine(pathCurrentDirectory, GuidFileName);
-                        File.Copy(f, ExtractPath, true);
+                        UpdateFileName = Path.GetFileName(f);
+                        ProgramFilePath = Path.Combine(pathCurrentDirectory, UpdateFileName);
+                        File.Copy(f, ProgramFilePath, true);
                     }
                 }
 
