@@ -94,7 +94,7 @@ Public Class TextboxX_fensaroAll
         End If
     End Sub
 
-    Private Sub Class1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub TextboxX_fensaro_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If myTypeAll = TypeAll.Numeric Or myTypeAll = TypeAll.separators Or myTypeAll = TypeAll.NumericBaSefr Then
 
             ' Numeric mode blocks a leading zero. NumericBaSefr does not.
@@ -109,12 +109,12 @@ Public Class TextboxX_fensaroAll
 
     End Sub
 
-    Private Sub Class1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub TextboxX_fensaro_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' Multiline boxes need Enter for new lines, so only single-line boxes select all on Enter.
         If (Not Me.Multiline And (e.KeyCode = Keys.Enter)) Or (e.KeyCode = Keys.Down) Or (e.KeyCode = Keys.Up) Then Me.SelectAll()
 
     End Sub
-    Private Sub Class1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+    Private Sub TextboxX_fensaro_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         ' An invalid date is cleared silently on leaving. The keyboard goes back to Persian only
         ' on the other branch.
         If myTypeAll = TypeAll.shamsi_date And Not IsDate(shamsi_to_miliadi.tabdil(Me.Text)) Then
@@ -125,7 +125,7 @@ Public Class TextboxX_fensaroAll
 
     End Sub
 
-    Private Sub Class1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.TextChanged
+    Private Sub TextboxX_fensaro_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.TextChanged
         ' PriceInt (an amount in whole rials, the decree's total pay) is shown and kept the same way.
         If myTypeAll = TypeAll.separators Or myTypeAll = TypeAll.PriceInt Then
             ' Strips the commas and regroups the digits, so "1234567" shows as "1,234,567". A
