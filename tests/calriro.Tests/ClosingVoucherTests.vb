@@ -1,6 +1,6 @@
 Imports calriro
 
-' The year's closing voucher (issue 22 item 7, Form_Sanad_Ekhtetamy) through "سند اختتامیه".
+' The year's closing voucher (Form_Sanad_Ekhtetamy) through "سند اختتامیه".
 Public Class ClosingVoucherTests
     Public Sub New()
         SignedIn.Connect()

@@ -1,6 +1,6 @@
 Imports calriro
 
-' The credit ledgers written from their callers (issue 22 item 14) through "دفتر اعتبارات": an
+' The credit ledgers written from their callers through "دفتر اعتبارات": an
 ' approved budget line of 1,000,000 and a registered voucher spending 250,000 of it.
 Public Class CreditLedgerTests
     Public Sub New()

@@ -1,6 +1,6 @@
 Imports calriro
 
-' The screens written from their callers (issue 22 items 7 and 14), each through the accounting
+' The screens written from their callers, each through the accounting
 ' window's own item.
 Public Class PlaceholderFormTests
     Public Sub New()

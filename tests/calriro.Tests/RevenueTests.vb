@@ -1,6 +1,6 @@
 Imports calriro
 
-' Revenue (issue 22 items 10 and 14): income slips, deposit slips shared among revenue accounts, and
+' Revenue: income slips, deposit slips shared among revenue accounts, and
 ' their voucher issued from the revenue review, through the accounting window's items. The revenue
 ' system is the product's, which Fensaro's sign-in hands on (set_narmafzar.system_daramad).
 Public Class RevenueTests

@@ -1,6 +1,6 @@
 Imports calriro
 
-' The related trial balances written from their callers (issue 22 item 7), through the accounting
+' The related trial balances written from their callers, through the accounting
 ' window's side-bar items and Form_Show_Taraz4's load button.
 Public Class TrialBalanceTests
     Public Sub New()

@@ -1,6 +1,6 @@
 Imports calriro
 
-' Issue 29 items 3, 8 and 9: villages, the approved budget's voucher, settlement, the village credit
+' Villages, the approved budget's voucher, settlement, the village credit
 ' ledger, statistics and the supplement, each from its own item of the accounting window.
 Public Class VillageBudgetTests
     Public Sub New()

@@ -1,6 +1,6 @@
 Imports calriro
 
-' The voucher reviews written from their callers (issue 22 item 7): "مرور اسناد" and
+' The voucher reviews written from their callers: "مرور اسناد" and
 ' "اسناد حذف شده", each through the accounting window's side-bar item.
 Public Class VoucherReviewTests
     Public Sub New()
