@@ -27,8 +27,7 @@ Partial Public Class Form_search_sanad_kol
     ''' <summary>The lines found, in Excel layout n of Form_yafte_sanad_kol.data_show.</summary>
     Private Sub excel(ByVal n As Integer)
         Form_yafte_sanad_kol.data_show(True, n)
-        Dim dt As Object = Form_yafte_sanad_kol.dtexicl
-        If TypeOf dt Is DataTable Then ClsFunction.ExportToExcelDt(DirectCast(dt, DataTable), Me.Text)
+        If Form_yafte_sanad_kol.dtexicl IsNot Nothing Then ClsFunction.ExportToExcelDt(Form_yafte_sanad_kol.dtexicl, Me.Text)
     End Sub
 
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
