@@ -14,14 +14,14 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             End If
         End If
         Dim aval_mah As String = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/01")
-        Dim fff As String
+        Dim payan_mah As String
         Select Case c1.SelectedIndex + 1
             Case Is < 7
-                fff = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/31")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/31")
             Case 12
-                fff = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/29")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/29")
             Case Else
-                fff = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/30")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/30")
 
         End Select
         Try
@@ -129,7 +129,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             name_deh = ""
         End If
         Dim dt_personel_motabar As New DataTable
-        dt_personel_motabar = objDbfunctions.FunQry("select code_p from personel_motabar_mahane('" & aval_mah & "','" & fff & "') where code_estekhdam=" & Val(t1.Text) & "  and code_p not in(select code_p from p_Ev_Etelaate_Mahane where code_estakhdam='" & Val(t1.Text) & "'     and personel_motabar_mahane.code_a=code_a   and personel_motabar_mahane.code_sh=code_sh and personel_motabar_mahane.code_b=code_b and personel_motabar_mahane.code_da=code_da and personel_motabar_mahane.code_dy=code_dy    " & name_deh & "    AND sal_jari='" & Val(t3.Text) & "' and mah_jari='" & Val(c1.SelectedIndex + 1).ToString & "'  and (name like N'%کارکرد عادی%' or name like N'%مرخصی استحقاقی%') and magdar>'0' )  and code_p not in (select code_p from p_etlate_persnel where g_fal='1' and DateG_fal<='" & akhar_mah & "'   and personel_motabar_mahane.code_a=code_a   and personel_motabar_mahane.code_sh=code_sh and personel_motabar_mahane.code_b=code_b and personel_motabar_mahane.code_da=code_da and personel_motabar_mahane.code_dy=code_dy    " & name_deh & "  )  " & name_deh)
+        dt_personel_motabar = objDbfunctions.FunQry("select code_p from personel_motabar_mahane('" & aval_mah & "','" & payan_mah & "') where code_estekhdam=" & Val(t1.Text) & "  and code_p not in(select code_p from p_Ev_Etelaate_Mahane where code_estakhdam='" & Val(t1.Text) & "'     and personel_motabar_mahane.code_a=code_a   and personel_motabar_mahane.code_sh=code_sh and personel_motabar_mahane.code_b=code_b and personel_motabar_mahane.code_da=code_da and personel_motabar_mahane.code_dy=code_dy    " & name_deh & "    AND sal_jari='" & Val(t3.Text) & "' and mah_jari='" & Val(c1.SelectedIndex + 1).ToString & "'  and (name like N'%کارکرد عادی%' or name like N'%مرخصی استحقاقی%') and magdar>'0' )  and code_p not in (select code_p from p_etlate_persnel where g_fal='1' and DateG_fal<='" & akhar_mah & "'   and personel_motabar_mahane.code_a=code_a   and personel_motabar_mahane.code_sh=code_sh and personel_motabar_mahane.code_b=code_b and personel_motabar_mahane.code_da=code_da and personel_motabar_mahane.code_dy=code_dy    " & name_deh & "  )  " & name_deh)
         dt_personel_motabar = objDbfunctions.FunQry(" SELECT ebarat_mohasabati from p_avmazaya_mohasebat   where code_estekhdam=" & Val(t1.Text) & "  and   name_mazaya=N'کارکرد موثر'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
         If dt_personel_motabar.Rows.Count < 1 Then
             ShowMessage(1, "برای کارکرد موثر خصوصیات ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
