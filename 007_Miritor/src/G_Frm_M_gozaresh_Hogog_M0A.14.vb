@@ -219,17 +219,17 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                     ' Columns 0 and 1 are identifiers, so amounts are read from column 2 onward.
                     For i As Integer = 2 To DataGridView1.Columns.Count - 1
-                        Dim aaaaa As String = ""
+                        Dim mablag As String = ""
                         Try
                             ' Commas are stripped before conversion, and any cell that fails to
                             ' convert (empty, non-numeric) is shown as "0". With this custom
                             ' pattern a zero formats to an empty string, which the next line turns
                             ' into "0"; for example 1250000 becomes "1,250,000".
-                            aaaaa = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(j).Cells(i).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
+                            mablag = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(j).Cells(i).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
                         Catch ex As Exception
-                            aaaaa = "0"
+                            mablag = "0"
                         End Try
-                        If Val(aaaaa) = 0 Then aaaaa = "0"
+                        If Val(mablag) = 0 Then mablag = "0"
                         ' Hidden columns are left out of the grouped cells and their headers, so
                         ' the report follows the grid's current column visibility.
                         If DataGridView1.Columns(i).Visible = True Then
@@ -262,9 +262,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                                 End If
                                             End If
                                             If s_mazaya1 = "" Then
-                                                s_mazaya1 = aaaaa
+                                                s_mazaya1 = mablag
                                             Else
-                                                s_mazaya1 &= vbNewLine & aaaaa
+                                                s_mazaya1 &= vbNewLine & mablag
                                             End If
                                             mazayaS = 2
                                         ElseIf mazayaS = 2 Then
@@ -276,9 +276,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                                 End If
                                             End If
                                             If s_mazaya2 = "" Then
-                                                s_mazaya2 = aaaaa
+                                                s_mazaya2 = mablag
                                             Else
-                                                s_mazaya2 &= vbNewLine & aaaaa
+                                                s_mazaya2 &= vbNewLine & mablag
                                             End If
                                             mazayaS = 3
                                         ElseIf mazayaS = 3 Then
@@ -292,9 +292,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                             End If
 
                                             If s_mazaya3 = "" Then
-                                                s_mazaya3 = aaaaa
+                                                s_mazaya3 = mablag
                                             Else
-                                                s_mazaya3 &= vbNewLine & aaaaa
+                                                s_mazaya3 &= vbNewLine & mablag
                                             End If
 
                                             mazayaS = 1
@@ -302,9 +302,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                     Else
 
                                         If s_karkard = "" Then
-                                            s_karkard = aaaaa
+                                            s_karkard = mablag
                                         Else
-                                            s_karkard &= vbNewLine & aaaaa
+                                            s_karkard &= vbNewLine & mablag
 
                                         End If
 
@@ -319,9 +319,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                             End If
                                         End If
                                         If s_kosorat1 = "" Then
-                                            s_kosorat1 = aaaaa
+                                            s_kosorat1 = mablag
                                         Else
-                                            s_kosorat1 &= vbNewLine & aaaaa
+                                            s_kosorat1 &= vbNewLine & mablag
                                         End If
                                         kosoratS = 2
                                     ElseIf kosoratS = 2 Then
@@ -333,9 +333,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                             End If
                                         End If
                                         If s_kosorat2 = "" Then
-                                            s_kosorat2 = aaaaa
+                                            s_kosorat2 = mablag
                                         Else
-                                            s_kosorat2 &= vbNewLine & aaaaa
+                                            s_kosorat2 &= vbNewLine & mablag
                                         End If
                                         kosoratS = 3
                                     ElseIf kosoratS = 3 Then
@@ -347,9 +347,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                             End If
                                         End If
                                         If s_kosorat3 = "" Then
-                                            s_kosorat3 = aaaaa
+                                            s_kosorat3 = mablag
                                         Else
-                                            s_kosorat3 &= vbNewLine & aaaaa
+                                            s_kosorat3 &= vbNewLine & mablag
                                         End If
                                         kosoratS = 1
                                     End If
@@ -365,9 +365,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                     End If
 
                                     If s_taahodat1 = "" Then
-                                        s_taahodat1 = aaaaa
+                                        s_taahodat1 = mablag
                                     Else
-                                        s_taahodat1 &= vbNewLine & aaaaa
+                                        s_taahodat1 &= vbNewLine & mablag
                                     End If
                                     taahodatS = 2
                                 ElseIf taahodatS = 2 Then
@@ -381,9 +381,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
 
                                     If s_taahodat2 = "" Then
-                                        s_taahodat2 = aaaaa
+                                        s_taahodat2 = mablag
                                     Else
-                                        s_taahodat2 &= vbNewLine & aaaaa
+                                        s_taahodat2 &= vbNewLine & mablag
                                     End If
                                     taahodatS = 1
                                 End If
@@ -394,9 +394,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                         ' ahead of the base amounts added in the next pass.
                         If (Trim(DataGridView1.Columns(i).Name) = "sum_mazaya") Or (Trim(DataGridView1.Columns(i).Name) = "sum_kosorat") Or (Trim(DataGridView1.Columns(i).Name) = "sum_tahodatt") Or (Trim(DataGridView1.Columns(i).Name) = "sum_daryafti") Then
                             If s_kol = "" Then
-                                s_kol = aaaaa
+                                s_kol = mablag
                             Else
-                                s_kol &= vbNewLine & aaaaa
+                                s_kol &= vbNewLine & mablag
                             End If
                         End If
 
@@ -408,36 +408,36 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     ' cell. p_sandogh tells the report whether the retirement base line is
                     ' present.
                     For i As Integer = 2 To DataGridView1.Columns.Count - 1
-                        Dim aaaaa As String = ""
+                        Dim mablag As String = ""
                         Try
-                            aaaaa = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(j).Cells(i).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
+                            mablag = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(j).Cells(i).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
                         Catch ex As Exception
-                            aaaaa = "0"
+                            mablag = "0"
                         End Try
-                        If Val(aaaaa) = 0 Then aaaaa = "0"
+                        If Val(mablag) = 0 Then mablag = "0"
                         If DataGridView1.Columns(i).Visible = True Then
                             If Trim(DataGridView1.Columns(i).Name) = "bime_mashmol" Then
                                 If s_kol = "" Then
-                                    s_kol = aaaaa
+                                    s_kol = mablag
                                 Else
-                                    s_kol &= vbNewLine & aaaaa
+                                    s_kol &= vbNewLine & mablag
                                 End If
 
                                 p_pay = True
                             End If
                             If Trim(DataGridView1.Columns(i).Name) = "maliat_mashmol" Then
                                 If s_kol = "" Then
-                                    s_kol = aaaaa
+                                    s_kol = mablag
                                 Else
-                                    s_kol &= vbNewLine & aaaaa
+                                    s_kol &= vbNewLine & mablag
                                 End If
                                 p_maliat = True
                             End If
                             If Trim(DataGridView1.Columns(i).Name) = "bime_mashmol_baznashastagi" Then
                                 If s_kol = "" Then
-                                    s_kol = aaaaa
+                                    s_kol = mablag
                                 Else
-                                    s_kol &= vbNewLine & aaaaa
+                                    s_kol &= vbNewLine & mablag
                                 End If
                                 p_sandogh = True
                             End If
