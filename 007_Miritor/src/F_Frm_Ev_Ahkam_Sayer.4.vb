@@ -55,12 +55,12 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
 
             code_kargah = Trim(k93.Rows(0).Item(5).ToString)
 
-            Dim test2 = New DataTable
-            test2 = objDbfunctions.FunQry(" select shomare_kargah,name_kargah from p_kargah where code_kargah='" & Replace(code_kargah, "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+            Dim kargah = New DataTable
+            kargah = objDbfunctions.FunQry(" select shomare_kargah,name_kargah from p_kargah where code_kargah='" & Replace(code_kargah, "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
 
             Try
-                t7.Text = Trim(test2.Rows(0).Item(0).ToString)
-                t8.Text = Trim(test2.Rows(0).Item(1).ToString)
+                t7.Text = Trim(kargah.Rows(0).Item(0).ToString)
+                t8.Text = Trim(kargah.Rows(0).Item(1).ToString)
 
             Catch ex As Exception
                 t7.Text = ""
@@ -131,11 +131,11 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
             Co2.SelectedIndex = CInt(Val(k93.Rows(0)("mafiatomr").ToString))
 
 
-            Dim test3 = New DataTable
-            test3 = objDbfunctions.FunQry("select mafiatBaz from p_Ev_Ahkam_Sayer where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "'  and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
-            If test3.Rows.Count > 0 Then
+            Dim mafiat = New DataTable
+            mafiat = objDbfunctions.FunQry("select mafiatBaz from p_Ev_Ahkam_Sayer where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "'  and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
+            If mafiat.Rows.Count > 0 Then
 
-                Co3.SelectedIndex = CInt(Val(test3.Rows(0)("mafiatBaz").ToString))
+                Co3.SelectedIndex = CInt(Val(mafiat.Rows(0)("mafiatBaz").ToString))
             End If
         Else
 
