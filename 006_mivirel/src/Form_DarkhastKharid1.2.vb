@@ -249,19 +249,19 @@ Partial Public Class Form_DarkhastKharid1
             cm.SelectCommand.CommandType = CommandType.Text
             cm.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             cm.Fill(ds, "kala")
-            Dim test1 As Integer, kdr As Integer = 0, jj As Integer = 0
+            Dim found As Integer, kdr As Integer = 0, jj As Integer = 0
             For i = 0 To ds.Tables("kala").Rows.Count - 1
                 ' The entered code must equal the first two columns joined. For example, "12" and
                 ' "7" match "127". Different splits can match the same text, so matches are
                 ' counted.
                 If Trim(Trim(ds.Tables("kala").Rows(i).Item(0).ToString) & Trim(ds.Tables("kala").Rows(i).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    test1 = 1
+                    found = 1
                     kdr = i
                     jj = jj + 1
                 End If
             Next
             ' No match clears the code, name and both code parts of the row and returns False.
-            If test1 = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex

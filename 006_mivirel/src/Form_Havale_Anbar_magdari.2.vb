@@ -35,10 +35,10 @@ Partial Public Class Form_Havale_Anbar_magdari
 
             cmd2.SelectCommand.CommandType = CommandType.Text
             cmd2.Fill(data2, "kala")
-            Dim test1 As Integer
+            Dim found As Integer
             Dim index As Integer
             Dim row_index As Integer
-            test1 = 0
+            found = 0
             Dim index1 As Integer
             index1 = 0
             For index = 0 To data2.Tables("kala").Rows.Count - 1
@@ -47,14 +47,14 @@ Partial Public Class Form_Havale_Anbar_magdari
                 ' text, with no separator, so "12" and "5" give "125". "1" and "25" also give
                 ' "125", so every catalogue row is scanned and index1 counts the hits.
                 If Trim(Trim(data2.Tables("kala").Rows(index).Item(0).ToString) & Trim(data2.Tables("kala").Rows(index).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    test1 = 1
+                    found = 1
                     row_index = index
                     index1 = index1 + 1
 
                 End If
 
             Next
-            If test1 = 0 Then
+            If found = 0 Then
 
                 ' The selection highlight is white while a message is shown. KeyUp sets it back to
                 ' LightSkyBlue.
@@ -130,23 +130,23 @@ Partial Public Class Form_Havale_Anbar_magdari
 
             cmd2.SelectCommand.CommandType = CommandType.Text
             cmd2.Fill(data2, "kala")
-            Dim test1 As Integer
+            Dim found As Integer
             Dim index As Integer
             Dim row_index As Integer
-            test1 = 0
+            found = 0
             Dim index1 As Integer
             index1 = 0
             For index = 0 To data2.Tables("kala").Rows.Count - 1
 
                 If Trim(Trim(data2.Tables("kala").Rows(index).Item(0).ToString) & Trim(data2.Tables("kala").Rows(index).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    test1 = 1
+                    found = 1
                     row_index = index
                     index1 = index1 + 1
 
                 End If
 
             Next
-            If test1 = 0 Then
+            If found = 0 Then
 
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
