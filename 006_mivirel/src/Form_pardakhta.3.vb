@@ -448,7 +448,7 @@ Partial Public Class Form_pardakhta
     ''' </summary>
     Private Function test_sh_chek() As Boolean
 
-        Dim test1 As Boolean = True
+        Dim usable As Boolean = True
         Dim DT As DataTable
 
 
@@ -464,9 +464,9 @@ Partial Public Class Form_pardakhta
             ' gets that number again.
             sabt_chek1(sh_chek, DataGridView2.CurrentCell.RowIndex)
             DataGridView2.CurrentRow.Cells(4).Value = sh_chek
-            test1 = False
+            usable = False
         End If
-        Return test1
+        Return usable
     End Function
 
 
