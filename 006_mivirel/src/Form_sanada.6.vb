@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Partial Public Class Form_sanada
     Inherits System.Windows.Forms.Form
 
-    Dim sss As String
+    Dim copy_sanad As String
 
     Private Sub me_KeyUp(ByVal sender As Object, _
                         ByVal e As System.Windows.Forms.KeyEventArgs) Handles _
@@ -280,7 +280,7 @@ Partial Public Class Form_sanada
                 ' into.
                 If Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) = 0 And Trim(DataGridView1.CurrentRow.Cells(6).Value.ToString) = "" Then
                     copy = Me.DataGridView1.CurrentRow.Cells(0).Value
-                    sss = Me.TextBox1.Text
+                    copy_sanad = Me.TextBox1.Text
 
                     DataGridView1.CurrentRow.Selected = True
                 Else
@@ -336,16 +336,16 @@ Partial Public Class Form_sanada
                     copy = -1
                 End If
 
-                If Not CheckBox2.Checked And copy > 0 And Not sss = "" Then
+                If Not CheckBox2.Checked And copy > 0 And Not copy_sanad = "" Then
                     Dim cc As New SqlDataAdapter
                     Dim dss As New DataSet
 
                     cc.SelectCommand = New SqlCommand
                     cc.SelectCommand.Connection = Form_voroda.con
-                    ' The copied line is read from the voucher held in sss, not from the voucher
+                    ' The copied line is read from the voucher held in copy_sanad, not from the voucher
                     ' that is open now.
                     cc.SelectCommand.CommandText = "SELECT * FROM  sanad2 where code_s=@code_s and salmali=@salmali and r=@r"
-                    cc.SelectCommand.Parameters.AddWithValue("@code_s", sss)
+                    cc.SelectCommand.Parameters.AddWithValue("@code_s", copy_sanad)
                     cc.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
                     cc.SelectCommand.Parameters.AddWithValue("@r", CStr(copy))
                     cc.SelectCommand.CommandType = CommandType.Text
@@ -396,7 +396,7 @@ Partial Public Class Form_sanada
                 Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(copy - 1).Cells(0)
                 ' Both values are cleared, so one copy can be pasted only once.
                 copy = -1
-                sss = ""
+                copy_sanad = ""
             Else
                 Call Pmsgbox.ShowMessage(1, "سند شماره " & Me.TextBox1.Text & " ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
