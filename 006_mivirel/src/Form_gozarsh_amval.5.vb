@@ -128,10 +128,10 @@ Partial Public Class Form_gozarsh_amval
         seting(rep, "", "", "", "")
 
         Dim semat2, name2, semat3, name3 As String
-        Dim sss As String = ""
+        Dim s_salmali As String = ""
         Dim tbl1 As New DataTable
         ' Quotes are doubled so the entity code stays inside the literal. If the entity has no
-        ' fiscal years, sss stays empty and the report is not limited by year.
+        ' fiscal years, s_salmali stays empty and the report is not limited by year.
         tbl1 = objDbfunctions.FunQry("select code from  sal_mali where  code_dy<>'' and   code_dy='" & Replace(Classfrm.code_dy, "'", "''") & "' ", ClsFunction.DataType.DataTable)
         If tbl1.Rows.Count > 0 Then
 
@@ -139,15 +139,15 @@ Partial Public Class Form_gozarsh_amval
 
                 If i = 0 Then
 
-                    sss = " {daftar_amval.salmali}=" & Val(tbl1.Rows(i)(0).ToString) & "  "
+                    s_salmali = " {daftar_amval.salmali}=" & Val(tbl1.Rows(i)(0).ToString) & "  "
                 Else
 
-                    sss = sss & " or  {daftar_amval.salmali}=" & Val(tbl1.Rows(i)(0).ToString) & "  "
+                    s_salmali = s_salmali & " or  {daftar_amval.salmali}=" & Val(tbl1.Rows(i)(0).ToString) & "  "
                 End If
             Next
             ' The parentheses keep the ORed years from binding with the ANDed fragments before
             ' them.
-            sss = " and (" & sss & " )"
+            s_salmali = " and (" & s_salmali & " )"
 
         End If
         semat2 = ""
@@ -208,7 +208,7 @@ Partial Public Class Form_gozarsh_amval
         rep.SetParameterValue("ndate", c3.Checked)
         ' Every fragment starts with " and", so empty fragments drop out. All of them narrow the
         ' base noe='b' condition.
-        rep.RecordSelectionFormula = "  {daftar_amval.noe}='b' " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & sss
+        rep.RecordSelectionFormula = "  {daftar_amval.noe}='b' " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & s_salmali
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
     End Sub
