@@ -89,7 +89,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         Dim mah_shoro1, Sal_shoro As String
         Sal_shoro = t3.Text
 
-        mah_shoro1 = (c1.SelectedIndex + 1).ToString.ToString
+        mah_shoro1 = (c1.SelectedIndex + 1).ToString
 
         If Val(mah_shoro1) < 10 Then
             mah_shoro1 = "0" & mah_shoro1

@@ -205,7 +205,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             Dim dt_tarikh_enteha As New DataTable
             ' Deletion is blocked once a tax payment voucher exists for this year and month. The
             ' month here is SelectedIndex + 1 with no zero padding, e.g. index 2 gives "3".
-            dt_tarikh_enteha = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString.ToString & "'   ", ClsFunction.DataType.DataTable)
+            dt_tarikh_enteha = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString & "'   ", ClsFunction.DataType.DataTable)
             If dt_tarikh_enteha.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "برای ماه فوق سند مالیات ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -397,7 +397,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
             End If
 
             Dim dt_tarikh_enteha As New DataTable
-            dt_tarikh_enteha = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString.ToString & "' ", ClsFunction.DataType.DataTable)
+            dt_tarikh_enteha = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString & "' ", ClsFunction.DataType.DataTable)
             If dt_tarikh_enteha.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "برای ماه فوق سند مالیات ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub

@@ -24,7 +24,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         Dim dt As New DataTable
         ' The month is SelectedIndex + 1, so the first list item is month 1; with nothing selected
         ' the query uses month 0.
-        dt = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString.ToString & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & Replace(t3.Text, "'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString & "' ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             PMsgbox.ShowMessage(1, "برای ماه فوق سند مالیات ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return

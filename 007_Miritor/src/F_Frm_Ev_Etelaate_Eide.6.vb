@@ -13,7 +13,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         Dim dt_kar, dt_mazaya, dt_kos, dt_kosorat, dt_k_sa, dt_dastmozd, dt_shm_sh_hokm, dt_hokme_kosor, dt_av_m, dt_dastmozd_data As New DataTable
 
         Dim dt_pardakhtmali As New DataTable
-        dt_pardakhtmali = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & t3.Text & "' and mah='" & (c1.SelectedIndex + 1).ToString.ToString & "' ", ClsFunction.DataType.DataTable)
+        dt_pardakhtmali = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & t3.Text & "' and mah='" & (c1.SelectedIndex + 1).ToString & "' ", ClsFunction.DataType.DataTable)
         If dt_pardakhtmali.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "برای ماه فوق سند مالیات ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub

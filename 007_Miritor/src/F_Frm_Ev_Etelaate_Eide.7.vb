@@ -139,7 +139,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         Dim rss As New DataTable
         ' Month is the combo index plus one. A tax document already recorded for this year and
         ' month blocks the save.
-        rss = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & t3.Text.Replace("'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString().ToString & "' ", ClsFunction.DataType.DataTable)
+        rss = objDbfunctions.FunQry("select Sal from P_SanadPardakhtMaliyat where Sal='" & t3.Text.Replace("'", "''") & "' and mah='" & (c1.SelectedIndex + 1).ToString() & "' ", ClsFunction.DataType.DataTable)
         If rss.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "برای ماه فوق سند مالیات ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub

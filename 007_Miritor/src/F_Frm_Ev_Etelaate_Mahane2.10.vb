@@ -13,15 +13,15 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 Exit Sub
             End If
         End If
-        Dim aval_mah As String = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/01")
+        Dim aval_mah As String = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString())) + "/01")
         Dim payan_mah As String
         Select Case c1.SelectedIndex + 1
             Case Is < 7
-                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/31")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString())) + "/31")
             Case 12
-                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/29")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString())) + "/29")
             Case Else
-                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString().ToString())) + "/30")
+                payan_mah = Trim(Trim(Val(t3.Text).ToString()) + "/" + G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString())) + "/30")
 
         End Select
         Try
@@ -155,8 +155,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
 
         If NoeMali <> 0 Then
-            Dim noe_atf As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString().ToString & "_" & Trim(t1.Text))
-            Dim noe_atf_ino As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString().ToString)
+            Dim noe_atf As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString() & "_" & Trim(t1.Text))
+            Dim noe_atf_ino As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString())
             If TDeh.Text <> "" Then
 
                 dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & noe_atf.Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")

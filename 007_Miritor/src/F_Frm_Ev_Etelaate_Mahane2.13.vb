@@ -15,7 +15,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Pmsgbox.ShowMessage(1, "لطفا سال جاری را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim() & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString.ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim() & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -30,9 +30,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
         '**********************************************************
         If Not set_narmafzar.NoeMali = 0 Then
-            smat = Trim("shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text))
+            smat = Trim("shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text))
             '****************************************************************
-            ghor = Trim("sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString)
+            ghor = Trim("sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString)
             '****************************************************************
             'بررسی سند از قبل موجود 
             If Not TDeh.Text = "" Then
@@ -157,11 +157,11 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         Dim moaser As String
         Dim smat As String
         smat = Trim(Val(t3.Text).ToString)
-        moaser = Trim(smat & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/01")
+        moaser = Trim(smat & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/01")
         Select Case (c1.SelectedIndex + 1).ToString
-            Case Is < 7 : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/31")
-            Case 12 : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/29")
-            Case Else : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/30")
+            Case Is < 7 : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/31")
+            Case 12 : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/29")
+            Case Else : ghor = Trim(Val(t3.Text).ToString & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/30")
         End Select
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click

@@ -31,8 +31,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 ' The voucher key is built from the year, month and employee code. With TDeh set,
                 ' the check covers only the current unit. Otherwise it searches every unit and
                 ' lists the dehyari names, but only when BSH is 0.
-                Dim noe_a As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-                Dim noe_sph As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
+                Dim noe_a As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
+                Dim noe_sph As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString)
                 If TDeh.Text <> "" Then
 
                     dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & noe_a.Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -98,20 +98,20 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
             Dim str_start As String
             Dim str_end As String
-            str_start = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/01")
+            str_start = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/01")
             ' Month end day: months 1 to 6 end on the 31st, month 12 on the 29th and the rest on
             ' the 30th. For example, the eighth item (month 8) gives a range from day 01 to day
             ' 30. The range limits personel_motabar_mahane to records valid in that month.
             Select Case c1.SelectedIndex + 1
                 Case Is < 7
 
-                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/31")
+                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/31")
 
                 Case 12
-                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/29")
+                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/29")
 
                 Case Else
-                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString.ToString)) & "/30")
+                    str_end = Trim(Trim(Val(t3.Text).ToString) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Trim((c1.SelectedIndex + 1).ToString)) & "/30")
 
             End Select
 

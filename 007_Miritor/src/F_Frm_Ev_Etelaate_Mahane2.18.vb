@@ -54,8 +54,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         DataGridView1.ReadOnly = False
         کپیبهسایرپرسنلToolStripMenuItem.Enabled = True
         If set_narmafzar.NoeMali <> 0 Then
-            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-            Dim noe_atf2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
+            Dim noe_atf2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString)
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & Replace(noe_atf, "'", "''") & "' and code_a='" & set_data.code_a & "' " & _
                     " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & _
                     "  ", ClsFunction.DataType.DataTable)

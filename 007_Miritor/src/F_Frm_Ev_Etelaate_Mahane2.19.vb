@@ -27,7 +27,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
         ' This refuses the import when another user has this form open for the same record. The
         ' record key is t1, t3 and the month joined by "/", e.g. 25/1/3.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & CStr(Val(t1.Text)) & "/" & CStr(Val(t3.Text)) & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & CStr(Val(t1.Text)) & "/" & CStr(Val(t3.Text)) & "/" & Trim(c1.SelectedIndex + 1).ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " + Trim(dt.Rows(0)("NameKarbar").ToString) + " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub

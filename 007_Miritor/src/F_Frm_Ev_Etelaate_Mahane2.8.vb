@@ -27,7 +27,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         ' This looks for the same record held open by a different user. The key is
         ' employee/year/month, for example 12/Y/3, which is the same form as the flag released at
         ' the end.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString.ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0).Item("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             Exit Sub
@@ -37,8 +37,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Dim noe_atf_, NameNoeAtf As String
             ' The voucher key joins the year, set_mah of the month and the employee code, each
             ' trimmed.
-            noe_atf_ = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text) & "") 'نوع عطف 
-            NameNoeAtf = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            noe_atf_ = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text) & "") 'نوع عطف 
+            NameNoeAtf = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString)
 
             ' When TDeh has text, the search is limited to the current unit's codes. Otherwise
             ' every unit is searched and the names of the dehyari holding a voucher are listed.
@@ -232,7 +232,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Try
                 ' Errors here are ignored, so failing to release the open flag does not turn a
                 ' finished deletion into the error message below.
-                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & set_data.code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.ToString.Trim & "' and salmali='0' and code_a='" & set_data.code_a & "'   " & Where_Khas & "  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & set_data.code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.Trim & "' and salmali='0' and code_a='" & set_data.code_a & "'   " & Where_Khas & "  ", ClsFunction.DataType.DataTable)
             Catch ex As Exception
 
             End Try

@@ -13,7 +13,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             ShowMessage(1, "لطفا سال جاری را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Val(Trim(t6.Text)) & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Val(Trim(t6.Text)) & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0).Item("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -24,8 +24,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             Exit Sub
         End If
         If NoeMali <> 0 Then
-            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString.ToString) & "_" & Trim(t1.Text))
-            Dim noe_atf_p_m = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString.ToString))
+            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString) & "_" & Trim(t1.Text))
+            Dim noe_atf_p_m = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString))
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & Replace(noe_atf, "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 And BSH = 0 Then
                 ShowMessage(1, "برای ماه فوق سند ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -39,8 +39,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
         If ShowMessage(1, "آیا می خواهید اطلاعات فوق اصلاح شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
         If NoeMali <> 0 Then
-            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString.ToString) & "_" & Trim(t1.Text))
-            Dim noe_atf_p_m = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString.ToString))
+            Dim noe_atf = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString) & "_" & Trim(t1.Text))
+            Dim noe_atf_p_m = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString))
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & Replace(noe_atf, "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 And BSH = 0 Then
                 ShowMessage(1, "برای ماه فوق سند ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -82,7 +82,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         dt_m = objDbfunctions.FunQry(" select flag from p_Ev_Etelaate_Mahane where code_estakhdam=" & Val(t1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and ((sal_jari=" & Val(t3.Text) & " and mah_jari<" & Val(c1.SelectedIndex) + 1 & " )or sal_jari<" & Val(t3.Text) & ") and code_p='" & Replace(t6.Text, "'", "''") & "'", ClsFunction.DataType.DataTable)
         If dt_m.Rows.Count > 0 Then
             If Trim(t6.Text) <> "" Then
-                Dim date_ As DateTime = DateAdd(DateInterval.Month, -1, CDate(shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString.ToString) & "/" & "10")))
+                Dim date_ As DateTime = DateAdd(DateInterval.Month, -1, CDate(shamsi_to_miliadi.tabdil(Trim(t3.Text) & "/" & DateFunction.set_mah(Trim(c1.SelectedIndex + 1).ToString) & "/" & "10")))
                 Dim dtouren As String = MiladiToShamsi.tabdil(date_.Year, date_.Month, date_.Day)
                 Dim noe_atf = Trim("shr_" & Mid(dtouren, 1, 4) & "_" & Mid(dtouren, 6, 2) & "_" & Trim(t1.Text))
                 dt_m = objDbfunctions.FunQry("select code_s,date_s,sharh_articl,code_h,name_t as name_h ,mab_bad as bad,mab_bas as bas,code_g,code_k,code_m,code_t from sanad_kol where noe_atf='" & Replace(noe_atf, "'", "''") & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    order by r ", ClsFunction.DataType.DataTable)

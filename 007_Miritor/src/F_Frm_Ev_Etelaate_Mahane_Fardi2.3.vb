@@ -156,7 +156,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
     End Sub
     Private Sub DataGridView1_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         ' The lock key is employee/year/month/code_p. Only locks held by other users are counted.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & Replace(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Trim(t6.Text), "'", "''") & "' and salmali='0' " & _
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & Replace(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Trim(t6.Text), "'", "''") & "' and salmali='0' " & _
                                       "and code_a='" + code_a & "' " & _
        " and code_sh='" + code_sh & "' and code_b='" + code_b & "' and code_da='" + code_da & "' and code_dy='" + code_dy & "'  ", DataType.DataTable)
         ' In edit mode another user's lock is ignored. Otherwise the user is warned and the form

@@ -12,7 +12,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         Dim dt_sabt As New DataTable
         dt_sabt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and " & _
          "  CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(t1.Text) & "/" & Val(t3.Text) & "/" & _
-         Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Val(Trim(t6.Text)) & " and salmali='0' and code_a='" & set_data.code_a & "'  and " & _
+         Trim(c1.SelectedIndex + 1).ToString & "/" & Val(Trim(t6.Text)) & " and salmali='0' and code_a='" & set_data.code_a & "'  and " & _
          "code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", _
          ClsFunction.DataType.DataTable)
 

@@ -34,10 +34,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         ' voucher and the tax-payment blocks.
         If set_narmafzar.NoeMali <> 0 Then
             Dim sh_sanad As String
-            sh_sanad = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            sh_sanad = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
             Dim sanadp As String
 
-            sanadp = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+            sanadp = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
 
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & sh_sanad.Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
             If dt.Rows.Count > 0 And Fensaro.set_data.BSH = 0 Then
@@ -62,7 +62,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             Try
                 ' The flag key is employment code/year/month/personnel code. A failure is ignored
                 ' so it cannot block the reset.
-                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & MyBase.Name.Trim & "'  and   CodeKarbar =" & code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.ToString.Trim & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & MyBase.Name.Trim & "'  and   CodeKarbar =" & code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.Trim & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
             Catch ex As Exception
 
             End Try

@@ -64,7 +64,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
         ' Refuses when another user holds the lock row for this form and for the same employment
         ' code/year/month/personnel code key.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Trim(t6.Text)) & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Trim(t6.Text)) & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         ' A non-zero row count converts to True.
         If dt.Rows.Count Then
@@ -78,10 +78,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
             ' The voucher key is "shr_", then the year, then set_mah of the month number, then the
             ' employment code, joined by underscores.
-            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text)
             sh = Trim(sh)
 
-            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text)
             she = Trim(she)
 
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & SqlText(sh) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -115,17 +115,17 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
         If NoeMali Then
 
-            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim sh As String = "shr_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text)
             sh = Trim(sh)
 
-            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text)
+            Dim she As String = "sph_" & Trim(t3.Text) & "_" & (DateFunction.set_mah(c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text)
             she = Trim(she)
         End If
 
         ' The lock is checked a second time because another user may have opened the record while
         ' the confirmation dialog was waiting. When it is free, a lock row is written under this
         ' user's code.
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Trim(t6.Text)) & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Trim(t6.Text)) & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0).Item("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -136,7 +136,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             ' The lock key must be built the same way as in the checks above, as employment
             ' code/year/month/personnel code. If the format differs, other users' checks will not
             ' see this lock.
-            objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code_karbar & "','" & Me.Name.Trim & "','" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Trim(t6.Text)) & "','0','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code_karbar & "','" & Me.Name.Trim & "','" & SqlText(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Trim(t6.Text)) & "','0','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", ClsFunction.DataType.DataTable)
         End If
 
         ' Setting sabt to '0' marks the month as unsaved again. The calculated results below are

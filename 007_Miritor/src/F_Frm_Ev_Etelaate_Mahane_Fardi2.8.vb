@@ -225,7 +225,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         ' Looks for another user (CodeKarbar differs from code_karbar) holding this form's record
         ' open. The key is t1/t3/month/t6, for example "3/<year>/5/0000000123", so the month and
         ' t6 must be built exactly as elsewhere.
-        dt1 = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & Replace(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString().ToString() & "/" & Trim(t6.Text), "'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & Replace(t1.Text & "/" & t3.Text & "/" & Trim(c1.SelectedIndex + 1).ToString() & "/" & Trim(t6.Text), "'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt1.Rows.Count > 0 Then
             ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt1.Rows.Item(0).Item("NameKarbar").ToString()) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             code_personel = ""

@@ -27,7 +27,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         End If
 
 
-        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & Trim(c1.SelectedIndex + 1).ToString.ToString & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & code_karbar & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & Trim(c1.SelectedIndex + 1).ToString & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0).Item("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -37,8 +37,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         ' The voucher check runs only when NoeMali is nonzero. A voucher is recognised by noe_atf
         ' "shr_<year>_<month>_<employment>", with the month formatted by set_mah.
         If NoeMali <> 0 Then
-            tit1 = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
-            tit2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString)
+            tit1 = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
+            tit2 = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString)
 
 
             dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & tit1.Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -82,7 +82,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             ' Failures while releasing the lock are ignored, so they do not reach the outer
             ' handler and its "cannot delete" message.
             Try
-                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.ToString.Trim & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar.ToString & " and code ='" & t1.Text.Replace("'", "''") & "/" & t3.Text.Replace("'", "''") & "/" & (c1.SelectedIndex + 1).ToString.Trim & "/" & Trim(t6.Text).Replace("'", "''") & "' and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             Catch ex As Exception
             End Try
             reset()

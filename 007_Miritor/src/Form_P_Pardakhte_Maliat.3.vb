@@ -102,7 +102,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
         ' Nothing is saved unless at least one salary row exists for this year, month and unit.
         Dim comHogog As New SqlCommand("select code_p from p_M_Mohasebe_HogogShowKoliFuShow where sal_jari=@sal_jari and mah_jari=@mah_jari      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ")
         comHogog.Parameters.AddWithValue("@sal_jari", c1.Text.Trim)
-        comHogog.Parameters.AddWithValue("@mah_jari", (c2.SelectedIndex + 1).ToString.ToString)
+        comHogog.Parameters.AddWithValue("@mah_jari", (c2.SelectedIndex + 1).ToString)
         da_gRB = FillTable(comHogog)
         If da_gRB.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, "برای ماه فوق حقوق ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

@@ -25,7 +25,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
         Dim dtshomare As New DataTable
         ' The current record's Id is excluded so re-opening an existing document does not flag
         ' itself. For a new record Val(t1.Text) is 0, so every document for the month counts.
-        dtshomare = objDbfunctions.FunQry("select Id from P_SanadPardakhtMaliyat where Id<>'" & Val(t1.Text).ToString & "' and Sal='" & Trim(c1.Text).Replace("'", "''") & "' and mah='" & Val(c2.SelectedIndex + 1).ToString.ToString & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+        dtshomare = objDbfunctions.FunQry("select Id from P_SanadPardakhtMaliyat where Id<>'" & Val(t1.Text).ToString & "' and Sal='" & Trim(c1.Text).Replace("'", "''") & "' and mah='" & Val(c2.SelectedIndex + 1).ToString & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         If dtshomare.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "برای ماه فوق در کد" & Trim(dtshomare.Rows(0).Item(0).ToString) & " سند مالیات ثبت شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             t16.Clear()

@@ -202,7 +202,7 @@ Partial Public Class G_Frm_M_ListBime2
             Dim _dt_datalist As New DataTable
             _dt_datalist = CType(objDbfunctions.FunQry("select name_dy from dehyari where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable), DataTable)
             If Combobox_fensaro1.SelectedIndex = 1 Then
-                nameHesab = "\" + _dt_datalist.Rows(0).Item(0).ToString.ToString.Trim
+                nameHesab = "\" + _dt_datalist.Rows(0).Item(0).ToString.Trim
             Else
                 nameHesab = "\" + Trim(_dt_Kargah_Show.Rows(0).Item(0).ToString)
 
@@ -567,7 +567,7 @@ Partial Public Class G_Frm_M_ListBime2
                     End If
                 End If
                 If _date_pa_Tajil2 = "" Then
-                    _date_pa_Tajil2 = (_Dt_All_Prsnel2NoeBime2NoeKar.Rows(i).Item(3).ToString.ToString.Trim)
+                    _date_pa_Tajil2 = (_Dt_All_Prsnel2NoeBime2NoeKar.Rows(i).Item(3).ToString.Trim)
                 End If
 
                 ' _dt_keradkard_moasser is reused per employee here. The workshop-level day

@@ -393,7 +393,7 @@ Partial Public Class G_Frm_M_ListBime2
 
                 If paxx = "" Then
 
-                    paxx = dtpersnel.Rows(i1)(3).ToString.ToString.Trim
+                    paxx = dtpersnel.Rows(i1)(3).ToString.Trim
 
                 End If
 

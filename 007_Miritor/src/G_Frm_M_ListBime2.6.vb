@@ -314,7 +314,7 @@ Partial Public Class G_Frm_M_ListBime2
 
             End If
             If dattRalrator = "" Then
-                dattRalrator = dt1.Rows(s)(3).ToString.ToString.Trim
+                dattRalrator = dt1.Rows(s)(3).ToString.Trim
             End If
             dt3 = objDbfunctions.FunQry(" select sum(magdar)  from      p_M_Mohasebe_Hogog     as a  where  sal_jari='" & salJari & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  name_amalkar=N'کارکرد موثر' and code_p='" & Trim(dt1.Rows(s)(0).ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   " & whereShgrou1, ClsFunction.DataType.DataTable)
 

@@ -38,7 +38,7 @@ Partial Public Class G_Frm_M_ListMaliyat
         Dim tblmaliat As New DataTable
 
         tblmaliat = objDbfunctions.FunQry("select * from P_SanadPardakhtMaliyat " & _
-            " where  Sal='" & t1.Text.Trim & "' and mah='" & (c1.SelectedIndex + 1).ToString.ToString & "' " & _
+            " where  Sal='" & t1.Text.Trim & "' and mah='" & (c1.SelectedIndex + 1).ToString & "' " & _
              "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", ClsFunction.DataType.DataTable)
 
         If tblmaliat.Rows.Count < 1 Then
@@ -55,7 +55,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                 End If
                 If CheckBox1.Checked = True Then
                     Dim tblhogogmohasebemah As New DataTable
-                    tblhogogmohasebemah = objDbfunctions.FunQry(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "' " & _
+                    tblhogogmohasebemah = objDbfunctions.FunQry(" select magdar from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
                     If tblhogogmohasebemah.Rows.Count < 1 Then
                         If tahiyeNamedy = "" Then
@@ -83,7 +83,7 @@ Partial Public Class G_Frm_M_ListMaliyat
         If tblmaliat.Rows.Count < 1 Then
             Dim tblMaliyat As New DataTable
             If CheckBox1.Checked = False Then
-                tblMaliyat = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "' " & _
+                tblMaliyat = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "' " & _
                          "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
             End If
             Dim tblmaliatEydi As New DataTable
@@ -186,24 +186,24 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                 End If
                 Try
-                    Directory.CreateDirectory(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString)
+                    Directory.CreateDirectory(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString)
                 Catch ex As Exception
 
                 End Try
 
                 Try
-                    File.Delete(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\*.*")
+                    File.Delete(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\*.*")
                 Catch ex As Exception
 
                 End Try
                 Try
-                    Kill(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\*.*")
+                    Kill(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\*.*")
                 Catch ex As Exception
 
                 End Try
 
                 Dim TextKol As String = ""
-                TextKol = t1.Text & "," & (c1.SelectedIndex + 1).ToString.ToString.ToString
+                TextKol = t1.Text & "," & (c1.SelectedIndex + 1).ToString
 
                 If tblmaliat.Rows.Count > 0 And CheckBox1.Checked = False Then
                     TextKol = TextKol & "," & Val(tblmaliat.Rows(0)("MabMaliyat").ToString).ToString
@@ -213,7 +213,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                 End If
                 Dim tblmount As New DataTable
                 tblmount = objDbfunctions.FunQry("select sum(MabBad) from P_SanadPardakhtMaliyat " & _
-                                    " where  ((Sal='" & t1.Text.Trim & "' and mah<'" & (c1.SelectedIndex + 1).ToString.ToString & "' )or Sal<'" & t1.Text.Trim & "')" & _
+                                    " where  ((Sal='" & t1.Text.Trim & "' and mah<'" & (c1.SelectedIndex + 1).ToString & "' )or Sal<'" & t1.Text.Trim & "')" & _
                                     "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'      ", ClsFunction.DataType.DataTable)
                 If tblmaliat.Rows.Count > 0 And CheckBox1.Checked = False Then
                     TextKol = TextKol & "," & Val(tblmaliat.Rows(0)("MabBad").ToString).ToString
@@ -234,7 +234,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                 End If
                 If tblmaliat.Rows.Count > 0 Then
                     If Val(tblmaliat.Rows(0)("ShomarChek").ToString).ToString > 0 And (Val(tblmaliat.Rows(0)("Nahvepardakht").ToString) = 0 Or Val(tblmaliat.Rows(0)("Nahvepardakht").ToString) = 4) Then
-                        TextKol = TextKol & "," & tblmaliat.Rows(0)("ShomarChek").ToString.ToString
+                        TextKol = TextKol & "," & tblmaliat.Rows(0)("ShomarChek").ToString
                     Else
                         TextKol = TextKol & ","
                     End If
@@ -396,12 +396,12 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                 TextKol = TextKol & ","
                 TextKol = TextKol & "," & 0
-                If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WK" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT") Then
+                If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WK" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT") Then
 
                     Dim SWK As StreamWriter
 
 
-                    SWK = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WK" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT", True, System.Text.Encoding.Unicode)
+                    SWK = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WK" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT", True, System.Text.Encoding.Unicode)
 
                     SWK.WriteLine(TextKol)
                     SWK.Flush()
@@ -411,9 +411,9 @@ Partial Public Class G_Frm_M_ListMaliyat
                 Dim tblOther As New DataTable
 
                 TextKol = ""
-                If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WH" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT") Then
+                If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WH" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT") Then
                     Dim SWH As StreamWriter
-                    SWH = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WH" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT", True, System.Text.Encoding.Unicode)
+                    SWH = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WH" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT", True, System.Text.Encoding.Unicode)
                     Dim Shomaresaneh As Integer = 0
                     Dim codem As String = ""
                     For tedad = 0 To dtlist.Rows.Count - 1
@@ -426,14 +426,14 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                         codem = codem & "," & 1
                         Dim tbletlatvpardakhtsal As DataTable
-                        tbletlatvpardakhtsal = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString.ToString.ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+                        tbletlatvpardakhtsal = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_Hogog    where noe_amalkar='sum_daryafti' and sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
                         codem = codem & "," & Trim(tbletlatvpardakhtsal.Rows(0).Item(0).ToString)
 
                         Dim tblPayanKar As DataTable
 
                         tblPayanKar = objDbfunctions.FunQry("select code_p from p_Ev_Ahkam_Moshakhasat where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and   code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and " & ClsFunction.toPersianSQL(" name_hokm=N'حکم پایان خدمت' ") & _
-                         "  and date_ejra>='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString.ToString & "/01' ", ClsFunction.DataType.DataTable)
+                         "  and date_ejra>='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' ", ClsFunction.DataType.DataTable)
 
 
                         If tblPayanKar.Rows.Count > 0 Then
@@ -474,7 +474,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         Else
                             codem = codem & ","
                         End If
-                        tblOther = objDbfunctions.FunQry("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString.ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString.ToString & "/31'   ) ", ClsFunction.DataType.DataTable)
+                        tblOther = objDbfunctions.FunQry("select vaziat_moafiat,VaziatMahalKhamat,maskan,darsad_maskan,otomobil,darsad_otomobil from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   and tarikh_ejra in (select max(tarikh_ejra) from p_ep_maliat where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  and tarikh_ejra<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/31'   ) ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + 1
 
@@ -499,7 +499,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         End If
                         Dim tblEze As New DataTable
                         tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                        "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                        "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                             "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری'  ", ClsFunction.DataType.DataTable)
                         Dim Mabeze As Double = 0
                         If tblEze.Rows.Count > 0 Then
@@ -507,17 +507,17 @@ Partial Public Class G_Frm_M_ListMaliyat
                         End If
 
                         tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
                         If tblEze.Rows.Count > 0 Then
                             If Val(tblEze.Rows(0)(0).ToString) = 0 Then
                                 Dim tblhogogKolipardakhti As New DataTable
                                 tblEze = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                        "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", ClsFunction.DataType.DataTable)
 
                                 tblhogogKolipardakhti = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                      "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                                      "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                           "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
 
                                 Dim mabhogogKolipardakh As Double = 0
@@ -539,12 +539,12 @@ Partial Public Class G_Frm_M_ListMaliyat
                         End If
                         Dim Mabeydihogog As DataTable
                         Mabeydihogog = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                             "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                             "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                  "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
 
                         Dim tblMashmolMaliatasli As New DataTable
                         tblMashmolMaliatasli = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                           "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
 
                         codem = codem & ",0"
@@ -602,17 +602,17 @@ Partial Public Class G_Frm_M_ListMaliyat
 
 
                         tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات' ", ClsFunction.DataType.DataTable)
 
                         Dim tblMashmolMaliatasli2 As DataTable
                         tblMashmolMaliatasli2 = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'مشمول مالیات اصلی' ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             If Val(tblOther.Rows(0)(0).ToString) = 0 Then
                                 tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                                   "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                        "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'بیمه تامین اجتماعی سهم کارگر' ", ClsFunction.DataType.DataTable)
                                 If tblOther.Rows.Count > 0 Then
                                     codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
@@ -632,7 +632,7 @@ Partial Public Class G_Frm_M_ListMaliyat
 
 
                         tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                          "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                               "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  name_amalkar = N'اضافه کاری' ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
@@ -646,17 +646,17 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                             tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                   "    and  sal_jari='" & t1.Text.Trim & "' " & _
-                                                  "and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
+                                                  "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
                                                   " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' ) and name_amalkar in(select top(1) name_mazaya from p_av_mazaya_khososiat where  p_M_Mohasebe_HogogShowKoliFuShow.code_dy=code_dy and p_M_Mohasebe_HogogShowKoliFuShow.code_da=code_da and p_M_Mohasebe_HogogShowKoliFuShow.code_estakhdam =code_estekhdam and maliat='1' and (sale_sodor<'" & t1.Text.Trim & "' or (sale_sodor='" & t1.Text.Trim & "' and " & _
-                      "mahe_sodor<='" & (c1.SelectedIndex + 1).ToString.ToString & "'  ))   and (sale_ejra<'" & t1.Text.Trim & "' or (sale_ejra='" & t1.Text.Trim & "' and " & _
-                      "mahe_ejra<='" & (c1.SelectedIndex + 1).ToString.ToString & "'  ))   and p_M_Mohasebe_HogogShowKoliFuShow.name_amalkar =name_mazaya  ORDER BY sale_sodor DESC, mahe_sodor DESC  )", ClsFunction.DataType.DataTable)
+                      "mahe_sodor<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and (sale_ejra<'" & t1.Text.Trim & "' or (sale_ejra='" & t1.Text.Trim & "' and " & _
+                      "mahe_ejra<='" & (c1.SelectedIndex + 1).ToString & "'  ))   and p_M_Mohasebe_HogogShowKoliFuShow.name_amalkar =name_mazaya  ORDER BY sale_sodor DESC, mahe_sodor DESC  )", ClsFunction.DataType.DataTable)
 
 
                         Else
 
                             tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
                                                   "    and  sal_jari='" & t1.Text.Trim & "' " & _
-                                                  "and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
+                                                  "and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  (name_amalkar <> N'اضافه کاری' and name_amalkar<> N'عیدی و پاداش' and   name_amalkar<>N'کارکرد موثر'" & _
                                                   " and name_amalkar <> N'پایانکار'  and  name_amalkar <> N'پایان کار' ) and name_amalkar in(select top(1) name_mazaya from p_av_moarefi_mazaya where noe_mazaya <>N'حکمی' )  ", ClsFunction.DataType.DataTable)
 
                         End If
@@ -674,7 +674,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         codem = codem & ",0"
                         If set_narmafzar.NoeMali = 3 Then
                             tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                                  "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                                  "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                       "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  name_amalkar = N'عیدی و پاداش'  ", ClsFunction.DataType.DataTable)
 
                         Else
@@ -693,7 +693,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                             codem = codem & ",0"
                         End If
                         tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and (name_amalkar = N'پایانکار' or  name_amalkar = N'پایان کار' or  name_amalkar = N'مانده مرخصی'  or  name_amalkar = N'باز خرید مرخصی'  or  name_amalkar = N'باز خرید سنوات')  ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString)
@@ -736,7 +736,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         End If
 
                         tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + Mabeydimahanehogogi + MaberHogogi
@@ -744,7 +744,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                             codem = codem & "," & Mabeydimahanehogogi.ToString
                         End If
                         tblOther = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where  code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'  " & _
-                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString.ToString & "'   " & _
+                                            "    and  sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1).ToString & "'   " & _
                                                 "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
                         If tblOther.Rows.Count > 0 Then
                             codem = codem & "," & Val(tblOther.Rows(0)(0).ToString) + Mabeydimahanehogogi + MaberHogogi
@@ -764,15 +764,15 @@ Partial Public Class G_Frm_M_ListMaliyat
 
                     TextKol = ""
                     Try
-                        Kill(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT")
+                        Kill(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT")
                     Catch ex As Exception
 
                     End Try
                     Dim sabiq As String
                     If CheckBox4.Checked = True Then
-                        If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT") Then
+                        If Not File.Exists(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT") Then
                             Dim SWP As StreamWriter
-                            SWP = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & ".TXT", True, System.Text.Encoding.Unicode)
+                            SWP = New StreamWriter(dlg.SelectedPath & "\" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "\WP" & t1.Text.Trim & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & ".TXT", True, System.Text.Encoding.Unicode)
                             sabiq = ""
 
                             For tedad = 0 To dtlist.Rows.Count - 1
@@ -800,7 +800,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                     End If
                                 End If
                                 Dim tblEtlatTaahol3 As DataTable
-                                tblEtlatTaahol3 = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString.ToString.ToString & "' ) or sal_jari<'" & t1.Text & "') and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", ClsFunction.DataType.DataTable)
+                                tblEtlatTaahol3 = objDbfunctions.FunQry("select count (sal_jari) from       p_M_Mohasebe_HogogShowKoliFuShow    where noe_amalkar='sum_daryafti' and ((sal_jari='" & t1.Text & "' and mah_jari<='" & (c1.SelectedIndex + 1).ToString & "' ) or sal_jari<'" & t1.Text & "') and code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'", ClsFunction.DataType.DataTable)
                                 If tblEtlatTaahol3.Rows.Count > 0 Then
                                     If Val(tblEtlatTaahol3.Rows(0)(0).ToString) > 1 Then
                                         sabiq = sabiq & "," & 2
@@ -920,7 +920,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                 Dim tblBimet As DataTable
                                 tblBimet = objDbfunctions.FunQry("select noe_bime,name_bime,shomare_daftarche from p_ep_bime_sarbarg where code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
                                    " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and " & _
-                                   " ( tarikh_bime_shode <>'' and tarikh_bime_shode is not null and tarikh_bime_shode in(select max(tarikh_bime_shode)  from p_ep_bime_sarbarg where tarikh_bime_shode<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString.ToString & "/01' and " & _
+                                   " ( tarikh_bime_shode <>'' and tarikh_bime_shode is not null and tarikh_bime_shode in(select max(tarikh_bime_shode)  from p_ep_bime_sarbarg where tarikh_bime_shode<='" & t1.Text & "/" & ClsFunction.set_mah((c1.SelectedIndex + 1)).ToString & "/01' and " & _
                                   "code_p='" & Trim(dtlist.Rows(tedad).Item(0).ToString) & "'       " & _
                                   " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ))  " & _
                                      " ORDER BY  tarikh_bime_shode DESC ", ClsFunction.DataType.DataTable)

@@ -34,7 +34,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
         If Val(t3.Text) > 0 Then
             ' The key uses c1's zero-based index plus one. For example t6 "5", c1 index 2 and t1
             ' "12" give "sphm_5_" & set_mah(3) & "_12".
-            noe_atf = Trim("sphm" & "_" & Trim(t6.Text) + "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString + "_" + Trim(t1.Text))
+            noe_atf = Trim("sphm" & "_" & Trim(t6.Text) + "_" & set_mah(c1.SelectedIndex + 1).ToString + "_" + Trim(t1.Text))
 
             Dim dta As New DataTable
             ' Only lines with mab_bas > 0 count. Sorting by shomare DESC puts the latest voucher

@@ -30,7 +30,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
         ' Builds the tag of the voucher rows that belong to this batch from the year text, the
         ' month value for the selected month (index + 1) and the batch code. The sanad2 delete
         ' matches on this exact string, so a different tag removes nothing.
-        Me.noe_atf = Trim("sphm_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+        Me.noe_atf = Trim("sphm_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
         '---------------------------------آیا سند زده شده است  
         Dim Dtb As DataTable = objDbfunctions.FunQry("select code_s from sanad1 where salmali='" & set_data.id_salmali & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_s='" & Val(t3.Text) & "' and sabt_m='1'", ClsFunction.DataType.DataTable)
         If Dtb.Rows.Count > 0 Then

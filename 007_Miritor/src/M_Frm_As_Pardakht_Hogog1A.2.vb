@@ -120,7 +120,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         ' The payment tag is "sph_", year, month and payment code joined by "_". For example, year
         ' 1402 and code 5 give "sph_1402_<month>_5".
-        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
         Try
             M_Frm_As_Pardakht_Hogog_Per1A.ShowDialog()
             M_Frm_As_Pardakht_Hogog_Per1A.Dispose()

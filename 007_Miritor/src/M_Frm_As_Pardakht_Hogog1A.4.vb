@@ -18,7 +18,7 @@ Partial Class M_Frm_As_Pardakht_Hogog1A
     Private Sub t3_TextChanged(sender As Object, e As EventArgs) Handles t3.TextChanged
         If Trim(t3.Text) = "0" Then t3.Clear()
         If Val(t3.Text) > 0 Then
-            noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah((c1.SelectedIndex + 1)).ToString.ToString & "_" & Trim(t1.Text))
+            noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah((c1.SelectedIndex + 1)).ToString & "_" & Trim(t1.Text))
             Dim dt As New DataTable
             dt = objDbfunctions.FunQry(" SELECT    (select  date_s from  sanad1 where  salmali=a.salmali and code_dy=a.code_dy and a.code_da=code_da and a.code_b=code_b and a.code_sh=code_sh and a.code_s=code_s  and a.code_a=code_a), sharh_articl, code_h, shomare, dae_ch, vagh,adres,Nazadebank,Telephone,ShomareSheba   FROM sanad2  as a  WHERE     mab_bas > 0  and noe_atf='" & Replace(noe_atf, "'", "''") & "' and salmali='" & id_salmali & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  order by  shomare DESC ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then

@@ -20,7 +20,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         ' The key has the form "sph_" + year + "_" + set_mah(month) + "_" + code. It must match
         ' how the payment's sanad2 lines were tagged, or the delete below removes nothing.
-        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
         Dim ds2 As DataTable = objDbfunctions.FunQry("select code_s from sanad1 where salmali='" & id_salmali & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_s='" & Val(t3.Text) & "' and sabt_m='1'", DataType.DataTable)
         ' Stops the edit when voucher t3 is marked sabt_m='1'.
         If ds2.Rows.Count > 0 Then Pmsgbox.ShowMessage(1, "سند فوق ثبت شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) : Exit Sub
@@ -213,7 +213,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         End If
         ' Rebuilt here so that a newly created code is included in the key.
-        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t1.Text))
+        noe_atf = Trim("sph_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
         M_Frm_As_Pardakht_Hogog_mazayaA.ShowDialog()
         ' Disposing the default instance makes the next use create a fresh form, so no state from
         ' this dialog carries over.

@@ -168,7 +168,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
 
             ' The voucher key joins "spa_", t6, the month from set_mah(c1 index + 1), t4 and t1,
             ' so changing any of these fields points the form at a different voucher.
-            noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
+            noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
 
             Dim dt As New DataTable
             ' Only rows with mab_bas above zero count, and the highest shomare wins.

@@ -7,7 +7,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
         If ToolStripButton10.Enabled = False Then Exit Sub
         ' The same key is rebuilt in edit() to find this payment's voucher lines in sanad2, so
         ' both places must build it from the same fields in the same order.
-        noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
+        noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
         If IsDate(tabdil(Trim(t2.Text))) = False Then
             ShowMessage(1, "لطفا تاریخ را صحیح وارد نمائید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, , )
             Call t2.Focus() : Exit Sub
@@ -134,7 +134,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
     Private Sub edit()
         ' Does nothing while the reverse button is disabled.
         If ToolStripButton11.Enabled = False Then Exit Sub
-        noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString.ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
+        noe_atf = Trim("spa_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t4.Text) & "_" & Trim(t1.Text))
         Dim dt As New DataTable
         ' A voucher with sabt_m = '1' is final and cannot be reversed from this form.
         dt = objdbfunctions.FunQry("select code_s from sanad1 where salmali ='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_s='" & Val(t3.Text) & "' and sabt_m='1'", ClsFunction.DataType.DataTable)
