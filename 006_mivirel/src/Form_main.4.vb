@@ -329,13 +329,12 @@ Partial Public Class Form_main
         calriro.set_data.id_salmali = CInt(codesalmali)
         ' All five codes are reset to "0" before every opening, so values left over from an
         ' earlier use are overwritten before the dialog appears.
-        calriro.set_data.code_b = CStr(0)
-        calriro.set_data.code_a = CStr(0)
-        calriro.set_data.code_da = CStr(0)
-        calriro.set_data.code_dy = CStr(0)
-        calriro.set_data.code_sh = CStr(0)
-        ' The new instance is cast to Form only to call ShowDialog.
-        CType([for], System.Windows.Forms.Form).ShowDialog()
+        calriro.set_data.code_b = "0"
+        calriro.set_data.code_a = "0"
+        calriro.set_data.code_da = "0"
+        calriro.set_data.code_dy = "0"
+        calriro.set_data.code_sh = "0"
+        [for].ShowDialog()
     End Sub
 
     Private Sub درخواستکالاازانبارToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles درخواستکالاازانبارToolStripMenuItem.Click
