@@ -101,7 +101,7 @@ Partial Public Class Form_DarkhastKharid2
             db_show()
 
             ' This check runs after the incomplete rows have already been deleted.
-            If Val(Replace(CStr(t9.Text), ",", "", 1)) = 0 Then
+            If Val(Replace(t9.Text, ",", "", 1)) = 0 Then
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
@@ -314,7 +314,7 @@ Partial Public Class Form_DarkhastKharid2
         ' Replace with start 1 and no count removes every comma, e.g. "1,234" becomes 1234 before
         ' reformatting. Setting Text here raises this handler again, and it stops once the text no
         ' longer changes.
-        t9.Text = Format(Val(Replace(CStr(t9.Text), ",", "", 1)), "###,###,###,###,###,#.##")
+        t9.Text = Format(Val(Replace(t9.Text, ",", "", 1)), "###,###,###,###,###,#.##")
 
         ' Rewriting Text moves the caret, so it is put back at the end for typing.
         t9.SelectionStart = Len(t9.Text)
@@ -398,7 +398,7 @@ Partial Public Class Form_DarkhastKharid2
 
         ' Whole numbers are grouped by thousands: 1234567 shows as "1,234,567", and 0 shows as
         ' empty because every placeholder is "#".
-        t10.Text = Format(Val(Replace(CStr(t10.Text), ",", "", 1)), "###,###,###,###,###,###")
+        t10.Text = Format(Val(Replace(t10.Text, ",", "", 1)), "###,###,###,###,###,###")
 
         t10.SelectionStart = Len(t10.Text)
 

@@ -241,7 +241,7 @@ Partial Public Class Form_factor_b_kharid_A
                 cmd.Parameters.AddWithValue("@sum_t", Val(TextBox5.Text))
                 cmd.Parameters.AddWithValue("@sum_kol", Val(Replace(TextBox4.Text, ",", "")))
                 cmd.Parameters.AddWithValue("@sharh", Trim(TextBox17.Text))
-                cmd.Parameters.AddWithValue("@darsad", Trim(CStr(TextBox12.Text)))
+                cmd.Parameters.AddWithValue("@darsad", Trim(TextBox12.Text))
                 cmd.Parameters.AddWithValue("@tachphiph", Val(Replace(TextBox10.Text, ",", "")))
                 If CheckBox1.Checked = False Then
                     cmd.Parameters.AddWithValue("@name_m", Trim(TextBox8.Text))

@@ -249,7 +249,7 @@ Partial Public Class Form_factor_b_kharid_A
             x = CInt(CStr(dataset.Tables("factor_b_kharid1").Rows(0).Item(0) + 1))
 
         Else
-            x = CInt("1")
+            x = 1
         End If
         dataset = Nothing
         Return x

@@ -98,7 +98,7 @@ Partial Public Class Form_factor_kharid_a
                         Try
                             ' For cash invoices, the ledger code is 101 followed by the default
                             ' code2. Example: code2 "3" gives 1013.
-                            sqlstr.Parameters.AddWithValue("@code_h", Val(CStr(101) & Trim(Datstr.Tables("pish_farz").Rows(0).Item(0).ToString)))
+                            sqlstr.Parameters.AddWithValue("@code_h", Val("101" & Trim(Datstr.Tables("pish_farz").Rows(0).Item(0).ToString)))
 
                         Catch ex As Exception
                         End Try

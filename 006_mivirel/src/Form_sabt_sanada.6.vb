@@ -189,12 +189,12 @@ Partial Public Class Form_sabt_sanada
                     End If
 
                     ' The string "0" is converted to the Integer 0 here.
-                    Dim d As Integer = CStr("0")
-                    Dim i As Integer = CStr("0")
+                    Dim d As Integer = 0
+                    Dim i As Integer = 0
                     ' After this loop i equals the row count of daryaft2, or 0 when there are no
                     ' cheques, and the later r values are offset by it. Cheques with amount 0 get
                     ' no line but still use up a row number.
-                    For i = CStr("0") To dsa.Tables("daryaft2").Rows.Count - 1
+                    For i = 0 To dsa.Tables("daryaft2").Rows.Count - 1
                         Dim cmd As New SqlCommand
                         If Val(dsa.Tables("daryaft2").Rows(i).Item(0).ToString) > 0 Then
                             cmd.Connection = Form_voroda.con

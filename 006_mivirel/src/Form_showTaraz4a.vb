@@ -33,12 +33,12 @@ Public Class Form_showTaraz4a
         ' here.
         Select Case IsNumeric(ShamsiDate.Replace("/", ""))
             Case Is = False
-                Return CStr(0)
+                Return "0"
         End Select
         Try
             Select Case ShamsiDate.Length
                 Case Is <> 10
-                    Return CStr(0)
+                    Return "0"
                 Case Else
                     dtp = New PersianCalendar
                     ' An impossible month or day makes ToDateTime throw, and the Catch turns that
@@ -47,7 +47,7 @@ Public Class Form_showTaraz4a
                     Return dtMilady.ToShortDateString
             End Select
         Catch e
-            Return CStr(0)
+            Return "0"
         End Try
     End Function
     ''' <summary>
