@@ -23,7 +23,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         dt = New DataTable
 
         dt_p.Rows.Clear()
-        dt = objDbfunctions.FunQry(" SELECT noe_estekhdam,SabtSanad from p_estekhdam where code_estekhdam = '" & Val(CStr(t1.Text)) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry(" SELECT noe_estekhdam,SabtSanad from p_estekhdam where code_estekhdam = '" & Val(t1.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             t2.Text = Trim(dt.Rows(0)(0).ToString)
             SabtHogogBadonSanadMAhGAblEstekhdam = dt.Rows(0)(1)

@@ -241,8 +241,8 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.t1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                         C_Frm_Ep_hesab.t2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                        C_Frm_Ep_hesab.code_v1hp = CInt(0)
-                        C_Frm_Ep_hesab.code_v2hp = CInt(0)
+                        C_Frm_Ep_hesab.code_v1hp = 0
+                        C_Frm_Ep_hesab.code_v2hp = 0
                     Else
                         C_Frm_Ep_hesab.t1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
                         C_Frm_Ep_hesab.t2.Text = Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)
@@ -327,8 +327,8 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' code_v1hp and code_v2hp are zeroed, but cells 7 to 11 are not written.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                        C_Frm_Ep_hesab.code_v1hp = CInt(0)
-                        C_Frm_Ep_hesab.code_v2hp = CInt(0)
+                        C_Frm_Ep_hesab.code_v1hp = 0
+                        C_Frm_Ep_hesab.code_v2hp = 0
                     Else
                         C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)
 
@@ -352,8 +352,8 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' C_Frm_Ep_hesab.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                        C_Frm_Ep_hesab.code_v1hp = CInt(0)
-                        C_Frm_Ep_hesab.code_v2hp = CInt(0)
+                        C_Frm_Ep_hesab.code_v1hp = 0
+                        C_Frm_Ep_hesab.code_v2hp = 0
                     Else
                         C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)
 
@@ -385,8 +385,8 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' C_Frm_Ep_hesab.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                        C_Frm_Ep_hesab.code_v1hp = CInt(0)
-                        C_Frm_Ep_hesab.code_v2hp = CInt(0)
+                        C_Frm_Ep_hesab.code_v1hp = 0
+                        C_Frm_Ep_hesab.code_v2hp = 0
                     Else
                         C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)
 
@@ -420,8 +420,8 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.t5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
                         C_Frm_Ep_hesab.t6.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
-                        C_Frm_Ep_hesab.code_v1alalhasabh = CInt(0)
-                        C_Frm_Ep_hesab.code_v2alalhasabh = CInt(0)
+                        C_Frm_Ep_hesab.code_v1alalhasabh = 0
+                        C_Frm_Ep_hesab.code_v2alalhasabh = 0
                     Else
                         C_Frm_Ep_hesab.t5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
                         C_Frm_Ep_hesab.t6.Text = Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)

@@ -129,7 +129,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                    "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  ", ClsFunction.DataType.DataTable)
 
             Dim dt_shogl As New DataTable
-            Dim tedad_zan_p As String = CInt(0)
+            Dim tedad_zan_p As String = "0"
             Dim dt_shogl_p As DataTable
             ' The job comes from the employee's highest-olaviat decree. The LEFT JOIN lets
             ' name_shogl come back empty, which the check after the address lookup rejects.
@@ -202,15 +202,15 @@ Partial Public Class G_Frm_M_ListMaliyat
                 Exit Sub
             End If
 
-            Dim jam_mazaya As Double = CDbl(0)
-            Dim jam_mashmol_mali As Double = CDbl(0)
-            Dim mablagh_kol_maliat As Double = CDbl(0)
+            Dim jam_mazaya As Double = 0
+            Dim jam_mashmol_mali As Double = 0
+            Dim mablagh_kol_maliat As Double = 0
             Dim dt_eydi_p As New DataTable
             ' Bonus amounts come only from registered headers (sabt = '1') for the chosen month.
             ' When CheckBx1 is checked, mablagh_eydy stays 0, so bonuses are excluded from
             ' benefits, taxable income and tax.
             dt_eydi_p = objDbfunctions.FunQry("select sum(mablag) from p_M_Mohasebe_Eydi  where code_p='" & Trim(dt_kol.Rows(j).Item(0).ToString) & "'      and  Id In (select Id from p_M_Mohasebe_EydiSarbarg  where sal_jari='" & t1.Text.Trim & "' and mah_jari='" & (c1.SelectedIndex + 1) & "' and sabt ='1')", ClsFunction.DataType.DataTable)
-            Dim mablagh_eydy As Double = CDbl(0)
+            Dim mablagh_eydy As Double = 0
             If dt_eydi_p.Rows.Count > 0 And CheckBx1.Checked = False Then
                 mablagh_eydy = Val(dt_eydi_p.Rows(0).Item(0).ToString)
             End If
@@ -247,7 +247,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                                              "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'    and    name_amalkar=N'مالیات'   ", ClsFunction.DataType.DataTable)
 
             End If
-            Dim moafiat As Double = CDbl(0)
+            Dim moafiat As Double = 0
             If dt_maliyat_moafiat.Rows.Count > 0 Then
                 moafiat = Val(dt_maliyat_moafiat.Rows(0).Item(0).ToString)
                 ' A negative previous-month tax is kept and sets moaf. Added at the total below,
