@@ -141,7 +141,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate3).Focus();
+            TDate3.Focus();
         }
         // As Co1_16_SelectedIndexChanged, for Co1_3_SelectedIndexChanged.
         private void Co1_3_SelectedIndexChanged(object sender, EventArgs e)
@@ -165,7 +165,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate4).Focus();
+            TDate4.Focus();
         }
         // As Co1_16_SelectedIndexChanged, for Co1_4_SelectedIndexChanged.
         private void Co1_4_SelectedIndexChanged(object sender, EventArgs e)
@@ -189,7 +189,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             if (!ChSaken4.Visible)
-                ((Control) BtnMohasebe4).Focus();
+                BtnMohasebe4.Focus();
             else
                 ChSaken4.Focus();
         }

@@ -19,11 +19,11 @@ namespace Bravara
         {
             int num;
             string str;
-            if (((Control) TimeOr).Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
+            if (TimeOr.Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
             }
-            else if ((ClsFunction.Val(((Control) TimeOr).Text.Trim() + e.KeyChar) == 0.0 ? 1 : 0) != 0 & e.KeyChar.ToString() != "\b")
+            else if ((ClsFunction.Val(TimeOr.Text.Trim() + e.KeyChar) == 0.0 ? 1 : 0) != 0 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
             }
@@ -31,27 +31,27 @@ namespace Bravara
             {
                 // When the whole text is selected, a digit replaces it outright. The key is marked
                 // handled so it is not inserted a second time, and the caret moves to the end.
-                if (TimeOr.SelectedText.Length == ((Control) TimeOr).Text.Length & char.IsDigit(e.KeyChar))
+                if (TimeOr.SelectedText.Length == TimeOr.Text.Length & char.IsDigit(e.KeyChar))
                 {
                     e.Handled = true;
-                    ((Control) TimeOr).Text = e.KeyChar.ToString();
-                    TimeOr.SelectionStart = ((Control) TimeOr).Text.Length;
+                    TimeOr.Text = e.KeyChar.ToString();
+                    TimeOr.SelectionStart = TimeOr.Text.Length;
                 }
                 // Caps the value. For example, "100000000" followed by "5" would give 1000000005,
                 // so the key is refused.
-                if (ClsFunction.Val(((Control) TimeOr).Text.Trim() + e.KeyChar.ToString()) > 1000000000.0)
+                if (ClsFunction.Val(TimeOr.Text.Trim() + e.KeyChar.ToString()) > 1000000000.0)
                     e.Handled = true;
-                if (((Control) TimeOr).Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
+                if (TimeOr.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
                 // Counts the digits already after the point. Once there are two, every key but
                 // backspace is refused wherever the caret is, so "12.34" followed by "5" is
                 // blocked.
-                num = ((Control) TimeOr).Text.Trim().IndexOf(".");
+                num = TimeOr.Text.Trim().IndexOf(".");
                 str = "";
                 try
                 {
                     if (num > -1)
-                        str = ((Control) TimeOr).Text.Trim().Substring(num + 1, ((Control) TimeOr).Text.Trim().Length - num - 1);
+                        str = TimeOr.Text.Trim().Substring(num + 1, TimeOr.Text.Trim().Length - num - 1);
                 }
                 catch
                 {
@@ -68,8 +68,8 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Return)
                 return;
-            if (((Control) TNSOr).Visible)
-                ((Control) TNSOr).Focus();
+            if (TNSOr.Visible)
+                TNSOr.Focus();
             else
                 ChSaken21.Focus();
         }
@@ -82,10 +82,10 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Return)
                 return;
-            if (((Control) Co1_21).Visible)
-                ((Control) Co1_21).Focus();
-            else if (!((Control) Co1_21).Visible && ((Control) TNSOr).Visible)
-                ((Control) TNSOr).Focus();
+            if (Co1_21.Visible)
+                Co1_21.Focus();
+            else if (!Co1_21.Visible && TNSOr.Visible)
+                TNSOr.Focus();
         }
 
         /// <summary>
@@ -94,10 +94,10 @@ namespace Bravara
         /// </summary>
         private void buttonX4_Click(object sender, EventArgs e)
         {
-            ((Control) TMabAvarez).Text = "";
-            ((Control) TDT).Text = "";
-            ((Control) TMT).Text = "";
-            ((Control) TMabkol).Text = "";
+            TMabAvarez.Text = "";
+            TDT.Text = "";
+            TMT.Text = "";
+            TMabkol.Text = "";
         }
         
         /// <summary>
@@ -108,7 +108,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             if (!ChSaken4.Visible)
-                ((Control) BtnMohasebe4).Focus();
+                BtnMohasebe4.Focus();
             else
                 ChSaken4.Focus();
         }
@@ -124,7 +124,7 @@ namespace Bravara
         {
             if (e.KeyCode != Keys.Return)
                 return;
-            ((Control) TDate).Focus();
+            TDate.Focus();
         }
         
         /// <summary>
@@ -162,15 +162,15 @@ namespace Bravara
         {
             // Choosing the fourth entry, index 3, disables the discount fields. Disabling them
             // leaves any values already entered in place.
-            if (((ListControl) comboTakhfif).SelectedIndex == 3)
+            if (comboTakhfif.SelectedIndex == 3)
             {
-                ((Control) TDT).Enabled = false;
-                ((Control) TMT).Enabled = false;
+                TDT.Enabled = false;
+                TMT.Enabled = false;
             }
             else
             {
-                ((Control) TDT).Enabled = true;
-                ((Control) TMT).Enabled = true;
+                TDT.Enabled = true;
+                TMT.Enabled = true;
             }
         }
 
@@ -179,281 +179,281 @@ namespace Bravara
         /// </summary>
         private void comboTakhfif2_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif2).SelectedIndex == 3)
+            if (comboTakhfif2.SelectedIndex == 3)
             {
-                ((Control) TDT2).Enabled = false;
-                ((Control) TMT2).Enabled = false;
+                TDT2.Enabled = false;
+                TMT2.Enabled = false;
             }
             else
             {
-                ((Control) TDT2).Enabled = true;
-                ((Control) TMT2).Enabled = true;
+                TDT2.Enabled = true;
+                TMT2.Enabled = true;
             }
         }
 
         private void comboTakhfif21_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif21).SelectedIndex == 3)
+            if (comboTakhfif21.SelectedIndex == 3)
             {
-                ((Control) TDT21).Enabled = false;
-                ((Control) TMT21).Enabled = false;
+                TDT21.Enabled = false;
+                TMT21.Enabled = false;
             }
             else
             {
-                ((Control) TDT21).Enabled = true;
-                ((Control) TMT21).Enabled = true;
+                TDT21.Enabled = true;
+                TMT21.Enabled = true;
             }
         }
 
         private void comboTakhfif20_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif20).SelectedIndex == 3)
+            if (comboTakhfif20.SelectedIndex == 3)
             {
-                ((Control) TDT20).Enabled = false;
-                ((Control) TMT20).Enabled = false;
+                TDT20.Enabled = false;
+                TMT20.Enabled = false;
             }
             else
             {
-                ((Control) TDT20).Enabled = true;
-                ((Control) TMT20).Enabled = true;
+                TDT20.Enabled = true;
+                TMT20.Enabled = true;
             }
         }
 
         private void comboTakhfif19_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif19).SelectedIndex == 3)
+            if (comboTakhfif19.SelectedIndex == 3)
             {
-                ((Control) TDT19).Enabled = false;
-                ((Control) TMT19).Enabled = false;
+                TDT19.Enabled = false;
+                TMT19.Enabled = false;
             }
             else
             {
-                ((Control) TDT19).Enabled = true;
-                ((Control) TMT19).Enabled = true;
+                TDT19.Enabled = true;
+                TMT19.Enabled = true;
             }
         }
 
         private void comboTakhfif18_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif18).SelectedIndex == 3)
+            if (comboTakhfif18.SelectedIndex == 3)
             {
-                ((Control) TDT18).Enabled = false;
-                ((Control) TMT18).Enabled = false;
+                TDT18.Enabled = false;
+                TMT18.Enabled = false;
             }
             else
             {
-                ((Control) TDT18).Enabled = true;
-                ((Control) TMT18).Enabled = true;
+                TDT18.Enabled = true;
+                TMT18.Enabled = true;
             }
         }
 
         private void comboTakhfif17_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif17).SelectedIndex == 3)
+            if (comboTakhfif17.SelectedIndex == 3)
             {
-                ((Control) TDT17).Enabled = false;
-                ((Control) TMT17).Enabled = false;
+                TDT17.Enabled = false;
+                TMT17.Enabled = false;
             }
             else
             {
-                ((Control) TDT17).Enabled = true;
-                ((Control) TMT17).Enabled = true;
+                TDT17.Enabled = true;
+                TMT17.Enabled = true;
             }
         }
 
         private void comboTakhfif16_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif16).SelectedIndex == 3)
+            if (comboTakhfif16.SelectedIndex == 3)
             {
-                ((Control) TDT16).Enabled = false;
-                ((Control) TMT16).Enabled = false;
+                TDT16.Enabled = false;
+                TMT16.Enabled = false;
             }
             else
             {
-                ((Control) TDT16).Enabled = true;
-                ((Control) TMT16).Enabled = true;
+                TDT16.Enabled = true;
+                TMT16.Enabled = true;
             }
         }
 
         private void comboTakhfif15_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif15).SelectedIndex == 3)
+            if (comboTakhfif15.SelectedIndex == 3)
             {
-                ((Control) TDT15).Enabled = false;
-                ((Control) TMT15).Enabled = false;
+                TDT15.Enabled = false;
+                TMT15.Enabled = false;
             }
             else
             {
-                ((Control) TDT15).Enabled = true;
-                ((Control) TMT15).Enabled = true;
+                TDT15.Enabled = true;
+                TMT15.Enabled = true;
             }
         }
 
         private void comboTakhfif14_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif14).SelectedIndex == 3)
+            if (comboTakhfif14.SelectedIndex == 3)
             {
-                ((Control) TDT14).Enabled = false;
-                ((Control) TMT14).Enabled = false;
+                TDT14.Enabled = false;
+                TMT14.Enabled = false;
             }
             else
             {
-                ((Control) TDT14).Enabled = true;
-                ((Control) TMT14).Enabled = true;
+                TDT14.Enabled = true;
+                TMT14.Enabled = true;
             }
         }
 
         private void comboTakhfif13_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif13).SelectedIndex == 3)
+            if (comboTakhfif13.SelectedIndex == 3)
             {
-                ((Control) TDT13).Enabled = false;
-                ((Control) TMT13).Enabled = false;
+                TDT13.Enabled = false;
+                TMT13.Enabled = false;
             }
             else
             {
-                ((Control) TDT13).Enabled = true;
-                ((Control) TMT13).Enabled = true;
+                TDT13.Enabled = true;
+                TMT13.Enabled = true;
             }
         }
 
         private void comboTakhfif12_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif12).SelectedIndex == 3)
+            if (comboTakhfif12.SelectedIndex == 3)
             {
-                ((Control) TDT12).Enabled = false;
-                ((Control) TMT12).Enabled = false;
+                TDT12.Enabled = false;
+                TMT12.Enabled = false;
             }
             else
             {
-                ((Control) TDT12).Enabled = true;
-                ((Control) TMT12).Enabled = true;
+                TDT12.Enabled = true;
+                TMT12.Enabled = true;
             }
         }
 
         private void comboTakhfif11_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif11).SelectedIndex == 3)
+            if (comboTakhfif11.SelectedIndex == 3)
             {
-                ((Control) TDT11).Enabled = false;
-                ((Control) TMT11).Enabled = false;
+                TDT11.Enabled = false;
+                TMT11.Enabled = false;
             }
             else
             {
-                ((Control) TDT11).Enabled = true;
-                ((Control) TMT11).Enabled = true;
+                TDT11.Enabled = true;
+                TMT11.Enabled = true;
             }
         }
 
         private void comboTakhfif10_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif10).SelectedIndex == 3)
+            if (comboTakhfif10.SelectedIndex == 3)
             {
-                ((Control) TDT10).Enabled = false;
-                ((Control) TMT10).Enabled = false;
+                TDT10.Enabled = false;
+                TMT10.Enabled = false;
             }
             else
             {
-                ((Control) TDT10).Enabled = true;
-                ((Control) TMT10).Enabled = true;
+                TDT10.Enabled = true;
+                TMT10.Enabled = true;
             }
         }
 
         private void comboTakhfif9_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif9).SelectedIndex == 3)
+            if (comboTakhfif9.SelectedIndex == 3)
             {
-                ((Control) TDT9).Enabled = false;
-                ((Control) TMT9).Enabled = false;
+                TDT9.Enabled = false;
+                TMT9.Enabled = false;
             }
             else
             {
-                ((Control) TDT9).Enabled = true;
-                ((Control) TMT9).Enabled = true;
+                TDT9.Enabled = true;
+                TMT9.Enabled = true;
             }
         }
 
         private void comboTakhfif8_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif8).SelectedIndex == 3)
+            if (comboTakhfif8.SelectedIndex == 3)
             {
-                ((Control) TDT8).Enabled = false;
-                ((Control) TMT8).Enabled = false;
+                TDT8.Enabled = false;
+                TMT8.Enabled = false;
             }
             else
             {
-                ((Control) TDT8).Enabled = true;
-                ((Control) TMT8).Enabled = true;
+                TDT8.Enabled = true;
+                TMT8.Enabled = true;
             }
         }
 
         private void comboTakhfif7_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif7).SelectedIndex == 3)
+            if (comboTakhfif7.SelectedIndex == 3)
             {
-                ((Control) TDT7).Enabled = false;
-                ((Control) TMT7).Enabled = false;
+                TDT7.Enabled = false;
+                TMT7.Enabled = false;
             }
             else
             {
-                ((Control) TDT7).Enabled = true;
-                ((Control) TMT7).Enabled = true;
+                TDT7.Enabled = true;
+                TMT7.Enabled = true;
             }
         }
 
         private void comboTakhfif6_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif6).SelectedIndex == 3)
+            if (comboTakhfif6.SelectedIndex == 3)
             {
-                ((Control) TDT6).Enabled = false;
-                ((Control) TMT6).Enabled = false;
+                TDT6.Enabled = false;
+                TMT6.Enabled = false;
             }
             else
             {
-                ((Control) TDT6).Enabled = true;
-                ((Control) TMT6).Enabled = true;
+                TDT6.Enabled = true;
+                TMT6.Enabled = true;
             }
         }
 
         private void comboTakhfif5_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif5).SelectedIndex == 3)
+            if (comboTakhfif5.SelectedIndex == 3)
             {
-                ((Control) TDT5).Enabled = false;
-                ((Control) TMT5).Enabled = false;
+                TDT5.Enabled = false;
+                TMT5.Enabled = false;
             }
             else
             {
-                ((Control) TDT5).Enabled = true;
-                ((Control) TMT5).Enabled = true;
+                TDT5.Enabled = true;
+                TMT5.Enabled = true;
             }
         }
 
         private void comboTakhfif4_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif4).SelectedIndex == 3)
+            if (comboTakhfif4.SelectedIndex == 3)
             {
-                ((Control) TDT4).Enabled = false;
-                ((Control) TMT4).Enabled = false;
+                TDT4.Enabled = false;
+                TMT4.Enabled = false;
             }
             else
             {
-                ((Control) TDT4).Enabled = true;
-                ((Control) TMT4).Enabled = true;
+                TDT4.Enabled = true;
+                TMT4.Enabled = true;
             }
         }
 
         private void comboTakhfif3_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif3).SelectedIndex == 3)
+            if (comboTakhfif3.SelectedIndex == 3)
             {
-                ((Control) TDT3).Enabled = false;
-                ((Control) TMT3).Enabled = false;
+                TDT3.Enabled = false;
+                TMT3.Enabled = false;
             }
             else
             {
-                ((Control) TDT3).Enabled = true;
-                ((Control) TMT3).Enabled = true;
+                TDT3.Enabled = true;
+                TMT3.Enabled = true;
             }
         }
 
@@ -463,15 +463,15 @@ namespace Bravara
         /// </summary>
         private void comboTakhfif22_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif22).SelectedIndex == 3)
+            if (comboTakhfif22.SelectedIndex == 3)
             {
-                ((Control) TDT22).Enabled = false;
-                ((Control) TMT22).Enabled = false;
+                TDT22.Enabled = false;
+                TMT22.Enabled = false;
             }
             else
             {
-                ((Control) TDT22).Enabled = true;
-                ((Control) TMT22).Enabled = true;
+                TDT22.Enabled = true;
+                TMT22.Enabled = true;
             }
         }
 
@@ -481,15 +481,15 @@ namespace Bravara
         /// </summary>
         private void comboTakhfif23_SelectedIndexChanged(object sender, EventArgs e)
         {
-            if (((ListControl) comboTakhfif23).SelectedIndex == 3)
+            if (comboTakhfif23.SelectedIndex == 3)
             {
-                ((Control) TDT23).Enabled = false;
-                ((Control) TMT23).Enabled = false;
+                TDT23.Enabled = false;
+                TMT23.Enabled = false;
             }
             else
             {
-                ((Control) TDT23).Enabled = true;
-                ((Control) TMT23).Enabled = true;
+                TDT23.Enabled = true;
+                TMT23.Enabled = true;
             }
         }
 
@@ -501,32 +501,32 @@ namespace Bravara
         {
             int num;
             string str;
-            if (((Control) Time22).Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
+            if (Time22.Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
             }
-            else if ((ClsFunction.Val(((Control) Time22).Text.Trim() + e.KeyChar) == 0.0 ? 1 : 0) != 0 & e.KeyChar.ToString() != "\b")
+            else if ((ClsFunction.Val(Time22.Text.Trim() + e.KeyChar) == 0.0 ? 1 : 0) != 0 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
             }
             else
             {
-                if (Time22.SelectedText.Length == ((Control) Time22).Text.Length & char.IsDigit(e.KeyChar))
+                if (Time22.SelectedText.Length == Time22.Text.Length & char.IsDigit(e.KeyChar))
                 {
                     e.Handled = true;
-                    ((Control) Time22).Text = e.KeyChar.ToString();
-                    Time22.SelectionStart = ((Control) Time22).Text.Length;
+                    Time22.Text = e.KeyChar.ToString();
+                    Time22.SelectionStart = Time22.Text.Length;
                 }
-                if (ClsFunction.Val(((Control) Time22).Text.Trim() + e.KeyChar.ToString()) > 1000000000.0)
+                if (ClsFunction.Val(Time22.Text.Trim() + e.KeyChar.ToString()) > 1000000000.0)
                     e.Handled = true;
-                if (((Control) Time22).Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
+                if (Time22.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
-                num = ((Control) Time22).Text.Trim().IndexOf(".");
+                num = Time22.Text.Trim().IndexOf(".");
                 str = "";
                 try
                 {
                     if (num > -1)
-                        str = ((Control) Time22).Text.Trim().Substring(num + 1, ((Control) Time22).Text.Trim().Length - num - 1);
+                        str = Time22.Text.Trim().Substring(num + 1, Time22.Text.Trim().Length - num - 1);
                 }
                 catch
                 {
@@ -547,11 +547,11 @@ namespace Bravara
             try
             {
                 // TAvarez is shared by every section and must be filled here too.
-                if (string.IsNullOrEmpty(((Control) Mablagh22).Text.Trim()) | string.IsNullOrEmpty(((Control) Time22).Text.Trim()) | string.IsNullOrEmpty(((Control) TNameShakhash22).Text.Trim()) | string.IsNullOrEmpty(((Control) TAvarez).Text.Trim()) | string.IsNullOrEmpty(((Control) TDate22).Text.Trim()))
+                if (string.IsNullOrEmpty(Mablagh22.Text.Trim()) | string.IsNullOrEmpty(Time22.Text.Trim()) | string.IsNullOrEmpty(TNameShakhash22.Text.Trim()) | string.IsNullOrEmpty(TAvarez.Text.Trim()) | string.IsNullOrEmpty(TDate22.Text.Trim()))
                 {
                     int num = (int) FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا موارد اجباری را وارد نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 }
-                else if (!ClsFunction.IsDate(((Control) TDate22).Text))
+                else if (!ClsFunction.IsDate(TDate22.Text))
                 {
                     int num = (int) FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا تاریخ را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 }
@@ -559,9 +559,9 @@ namespace Bravara
                 {
                     // TMT22 is subtracted even when it is empty or disabled, so it counts as
                     // whatever ClsFunction.Val returns for that text.
-                    double num1 = ClsFunction.Val(((Control) Time22).Text) * ClsFunction.Val(((Control) Mablagh22).Text);
-                    ((Control) TMabAvarez22).Text = num1.ToString();
-                    ((Control) TMabkol22).Text = (num1 - ClsFunction.Val(((Control) TMT22).Text)).ToString();
+                    double num1 = ClsFunction.Val(Time22.Text) * ClsFunction.Val(Mablagh22.Text);
+                    TMabAvarez22.Text = num1.ToString();
+                    TMabkol22.Text = (num1 - ClsFunction.Val(TMT22.Text)).ToString();
                 }
             }
             catch
@@ -574,10 +574,10 @@ namespace Bravara
         /// </summary>
         private void BtnDel22_Click(object sender, EventArgs e)
         {
-            ((Control) TMabAvarez22).Text = "";
-            ((Control) TDT22).Text = "";
-            ((Control) TMT22).Text = "";
-            ((Control) TMabkol22).Text = "";
+            TMabAvarez22.Text = "";
+            TDT22.Text = "";
+            TMT22.Text = "";
+            TMabkol22.Text = "";
         }
 
         /// <summary>
@@ -588,11 +588,11 @@ namespace Bravara
         {
             try
             {
-                if (string.IsNullOrEmpty(NoeD23.SelectedIndex.ToString()) | string.IsNullOrEmpty(OmreD23.SelectedIndex.ToString()) | ((Control) TedadD23).Text.Trim() == "" | string.IsNullOrEmpty(((Control) TNameShakhash23).Text.Trim()) | string.IsNullOrEmpty(((Control) TAvarez).Text.Trim()) | string.IsNullOrEmpty(((Control) TDate23).Text.Trim()))
+                if (string.IsNullOrEmpty(NoeD23.SelectedIndex.ToString()) | string.IsNullOrEmpty(OmreD23.SelectedIndex.ToString()) | TedadD23.Text.Trim() == "" | string.IsNullOrEmpty(TNameShakhash23.Text.Trim()) | string.IsNullOrEmpty(TAvarez.Text.Trim()) | string.IsNullOrEmpty(TDate23.Text.Trim()))
                 {
                     int num = (int) FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا موارد اجباری را وارد نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 }
-                else if (!ClsFunction.IsDate(((Control) TDate23).Text))
+                else if (!ClsFunction.IsDate(TDate23.Text))
                 {
                     int num = (int) FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا تاریخ را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 }
@@ -605,7 +605,7 @@ namespace Bravara
                         str2 = "  and  TDateAsA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateAsA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
                     // Rows are ordered by Id descending, and only row 0 is used, so the most
                     // recently added matching rate applies.
-                    DataTable dataCommand = ClsFunction.FunQry(false, "select  TMabAsle  from Table_ER_ZarayebListGathderakht where  IdZ='10' and TMOhitBAs=" + (object) NoeD23.SelectedIndex + " and TMOhitBTa= " + (object) OmreD23.SelectedIndex + " and code_dy='" + ClsFunction.code_dy + "' " + str2 + "   ORDER BY Id DESC");
+                    DataTable dataCommand = ClsFunction.FunQry(false, "select  TMabAsle  from Table_ER_ZarayebListGathderakht where  IdZ='10' and TMOhitBAs=" + NoeD23.SelectedIndex + " and TMOhitBTa= " + OmreD23.SelectedIndex + " and code_dy='" + ClsFunction.code_dy + "' " + str2 + "   ORDER BY Id DESC");
                     // No matching rate for this type, age, village code and optional year means
                     // nothing is calculated.
                     if (dataCommand.Rows.Count < 1)
@@ -616,9 +616,9 @@ namespace Bravara
                     {
                         // For example, a count of 4 at a rate of 25000 gives a levy of 100000, and
                         // a 10000 discount gives a net of 90000.
-                        double num = ClsFunction.Val(((Control) TedadD23).Text) * ClsFunction.Val(dataCommand.Rows[0]["TMabAsle"].ToString());
-                        ((Control) TMabAvarez23).Text = num.ToString();
-                        ((Control) TMabkol23).Text = (num - ClsFunction.Val(((Control) TMT23).Text)).ToString();
+                        double num = ClsFunction.Val(TedadD23.Text) * ClsFunction.Val(dataCommand.Rows[0]["TMabAsle"].ToString());
+                        TMabAvarez23.Text = num.ToString();
+                        TMabkol23.Text = (num - ClsFunction.Val(TMT23.Text)).ToString();
                     }
                 }
             }
@@ -632,10 +632,10 @@ namespace Bravara
         /// </summary>
         private void BtnDel23_Click(object sender, EventArgs e)
         {
-            ((Control) TMabAvarez23).Text = "";
-            ((Control) TDT23).Text = "";
-            ((Control) TMT23).Text = "";
-            ((Control) TMabkol23).Text = "";
+            TMabAvarez23.Text = "";
+            TDT23.Text = "";
+            TMT23.Text = "";
+            TMabkol23.Text = "";
         }
         
         /// <summary>
@@ -663,7 +663,7 @@ namespace Bravara
         {
             try
             {
-                Classfrm.SFormRep.printSmsFardi(ClsFunction.IdSalmali, ClsFunction.code_dy, Mablagh_Kol.ToString(), Idfard, Idkhanevade, ((Control) TAvarez).Text.Trim(), MohlateEgdam.ToString().Trim());
+                Classfrm.SFormRep.printSmsFardi(ClsFunction.IdSalmali, ClsFunction.code_dy, Mablagh_Kol.ToString(), Idfard, Idkhanevade, TAvarez.Text.Trim(), MohlateEgdam.ToString().Trim());
             }
             catch
             {
@@ -680,10 +680,10 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            if (!((Control) TMasahatHerfa).Visible)
-                ((Control) TDate9).Focus();
+            if (!TMasahatHerfa.Visible)
+                TDate9.Focus();
             else
-                ((Control) TMasahatHerfa).Focus();
+                TMasahatHerfa.Focus();
         }
 
         /// <summary>
@@ -694,7 +694,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) OmreD23).Focus();
+            OmreD23.Focus();
         }
 
         private void OmreD23_KeyDown(object sender, KeyEventArgs e)
@@ -702,7 +702,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TedadD23).Focus();
+            TedadD23.Focus();
         }
 
         private void Co1_6_KeyDown(object sender, KeyEventArgs e)
@@ -710,7 +710,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate6).Focus();
+            TDate6.Focus();
         }
 
         private void Co1_7_KeyDown(object sender, KeyEventArgs e)
@@ -718,7 +718,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate7).Focus();
+            TDate7.Focus();
         }
 
         private void Co1_19_KeyDown(object sender, KeyEventArgs e)
@@ -726,7 +726,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TMetrMorabe).Focus();
+            TMetrMorabe.Focus();
         }
 
         private void Co1_18_KeyDown(object sender, KeyEventArgs e)
@@ -734,7 +734,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TMasahatArse).Focus();
+            TMasahatArse.Focus();
         }
 
         private void Co1_16_KeyDown(object sender, KeyEventArgs e)
@@ -746,7 +746,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TNS).Focus();
+            TNS.Focus();
         }
 
         private void Co2_13_KeyDown(object sender, KeyEventArgs e)
@@ -754,7 +754,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TMArse).Focus();
+            TMArse.Focus();
         }
 
         private void Co2_11_KeyDown(object sender, KeyEventArgs e)
@@ -762,7 +762,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate11).Focus();
+            TDate11.Focus();
         }
 
         private void Co1_11_KeyDown(object sender, KeyEventArgs e)
@@ -770,7 +770,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TMST).Focus();
+            TMST.Focus();
         }
 
         private void Co1_10_KeyDown(object sender, KeyEventArgs e)
@@ -778,7 +778,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TDate10).Focus();
+            TDate10.Focus();
         }
 
         /// <summary>
@@ -789,7 +789,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) Co2_8).Focus();
+            Co2_8.Focus();
         }
 
         private void Co2_8_KeyDown(object sender, KeyEventArgs e)
@@ -797,7 +797,7 @@ namespace Bravara
             if (e.KeyCode != Keys.Return)
                 return;
             e.Handled = true;
-            ((Control) TMabK).Focus();
+            TMabK.Focus();
         }
         
         /// <summary>
@@ -806,7 +806,7 @@ namespace Bravara
         /// </summary>
         private void TMasahatArse_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(((Control) TMasahatArse).Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
+            if (Regex.IsMatch(TMasahatArse.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
                 e.Handled = true;
             if (!char.IsControl(e.KeyChar) && !char.IsDigit(e.KeyChar) && (e.KeyChar != '.' && Convert.ToChar(e.KeyChar) != '\b'))
                 e.Handled = true;
