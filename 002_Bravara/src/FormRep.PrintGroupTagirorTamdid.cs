@@ -101,7 +101,7 @@ namespace Bravara
             if (dt3.Rows.Count > 0)
             {
                 zarib = ClsFunction.Val(dt3.Rows[0][0].ToString()).ToString();
-                DateMohasebe=dt3.Rows[0][1].ToString().ToString();
+                DateMohasebe=dt3.Rows[0][1].ToString();
             }
                 
             // Drops the last three characters of the amount. Example: "4500000" becomes "4500".
