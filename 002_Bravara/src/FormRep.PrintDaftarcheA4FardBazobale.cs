@@ -331,26 +331,26 @@ namespace Bravara
 
             // The payment code is the amount, then one account-access digit, then two program
             // digits, then the check digit.
-            string alaki5 = ShMablagh + ShHesabdastresi + ShProgram;
+            string ShPay = ShMablagh + ShHesabdastresi + ShProgram;
 
             iTotal_Product = 0;
             iWeight = 2;
-            nMod = alaki5.Length - 1;
+            nMod = ShPay.Length - 1;
             for (; nMod > -1; nMod--)
             {
                 if (iWeight > 7) iWeight = 2;
-                iTotal_Product = iTotal_Product + (System.Convert.ToInt32(alaki5.Substring(nMod, 1)) * iWeight);
+                iTotal_Product = iTotal_Product + (System.Convert.ToInt32(ShPay.Substring(nMod, 1)) * iWeight);
                 iWeight = iWeight + 1;
             }
             iTotal_Product = iTotal_Product % 11;
             if (iTotal_Product == 0 | iTotal_Product == 1) iTotal_Product = 0;
             else iTotal_Product = 11 - iTotal_Product;
-            alaki5 = alaki5 + iTotal_Product;
+            ShPay = ShPay + iTotal_Product;
 
 
             // A second check digit is computed over the bill identifier followed by the payment
             // code.
-            string ZendBacode = Shpardakt + alaki5;
+            string ZendBacode = Shpardakt + ShPay;
             iTotal_Product = 0;
             iWeight = 2;
             nMod = ZendBacode.Length - 1;
@@ -363,10 +363,10 @@ namespace Bravara
             iTotal_Product = iTotal_Product % 11;
             if (iTotal_Product == 0 | iTotal_Product == 1) iTotal_Product = 0;
             else iTotal_Product = 11 - iTotal_Product;
-            alaki5 = alaki5 + iTotal_Product;
+            ShPay = ShPay + iTotal_Product;
 
-            alaki5 = "0";
-            repryalod.SetParameterValue("ShPay", alaki5);
+            ShPay = "0";
+            repryalod.SetParameterValue("ShPay", ShPay);
 
 
             // The barcode text is the bill identifier followed by the payment code, encoded as
@@ -382,7 +382,7 @@ namespace Bravara
             b.LabelPosition = BarcodeLib.LabelPositions.BOTTOMCENTER;
             System.Drawing.Image img;
 
-            img = new Bitmap(b.Encode(type, Shpardakt + alaki5, this.ForeColor, this.BackColor, intHeight, intWidth));
+            img = new Bitmap(b.Encode(type, Shpardakt + ShPay, this.ForeColor, this.BackColor, intHeight, intWidth));
             // The image is written under a Temporary folder in the current working directory. That
             // folder must already exist for Save to succeed.
             img.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));

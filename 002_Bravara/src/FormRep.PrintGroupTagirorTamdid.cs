@@ -214,8 +214,8 @@ namespace Bravara
             RptC.SetParameterValue("shhesab", Azzarz);
             #endregion
 
-            string Booom= "0";
-            RptC.SetParameterValue("ShPay", Booom);
+            string ShPay= "0";
+            RptC.SetParameterValue("ShPay", ShPay);
 
 
 
@@ -231,9 +231,9 @@ namespace Bravara
             type = TYPE.CODE128;
             b.LabelPosition = LabelPositions.BOTTOMCENTER;
 
-            // The barcode text is sh followed by Booom, 300x150 pixels, drawn in the form's own
+            // The barcode text is sh followed by ShPay, 300x150 pixels, drawn in the form's own
             // colours.
-            Bitmap image = new Bitmap(b.Encode(type, sh + Booom, this.ForeColor, this.BackColor, iw, ih));
+            Bitmap image = new Bitmap(b.Encode(type, sh + ShPay, this.ForeColor, this.BackColor, iw, ih));
             // The image makes a round trip through a file so its bytes can be stored as a
             // parameter. The Temporary folder must exist under the current directory.
             image.Save(System.IO.Path.Combine(Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
