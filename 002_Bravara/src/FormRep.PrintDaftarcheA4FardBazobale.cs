@@ -278,7 +278,7 @@ namespace Bravara
                 }
                 // The printed amount is read here from the first query.
                 SumAvarez = ClsFunction.Val(DataTable.Rows[0][0].ToString()).ToString();
-                AzDate = DataTable.Rows[0][1].ToString().ToString();
+                AzDate = DataTable.Rows[0][1].ToString();
             }
 
 

@@ -93,7 +93,7 @@ namespace Bravara
         if (dt1.Rows.Count > 0)
         {
              gety = ClsFunction.Val(dt1.Rows[0][0].ToString()).ToString();
-              googhi = dt1.Rows[0][1].ToString().ToString();
+              googhi = dt1.Rows[0][1].ToString();
         }
 
         double drs = 0;
