@@ -20,7 +20,7 @@ namespace Bravara
                     {
                         if (flagC == "0")
                         {
-                            FarsiMessageBox.MsgBox.ShowMessage((int)0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                            FarsiMessageBox.MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         }
                         return;
                     }
@@ -28,48 +28,48 @@ namespace Bravara
             }
             if (CodeList == 0)
             {
-                FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
             else
                 if (ClsFunction.Val(TMetrazAs.Text.Trim()) == 0)
                 {
-                    FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا (متراژ از) را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا (متراژ از) را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     TMetrazAs.Focus();
                 }
                 else
                     if (ClsFunction.Val(TMetrazTa.Text.Trim()) == 0)
                     {
-                        FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا (متراژ تا) را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا (متراژ تا) را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         TMetrazTa.Focus();
                     }
                     else
                         if (ClsFunction.Val(TMetrazAs.Text.Trim()) > ClsFunction.Val(TMetrazTa.Text.Trim()))
                         {
-                            FarsiMessageBox.MsgBox.ShowMessage((int)0, "(متراژ از) از (متراژ تا) بزرگتر می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                            FarsiMessageBox.MsgBox.ShowMessage(0, "(متراژ از) از (متراژ تا) بزرگتر می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                             TMetrazAs.Focus();
                         }
                         else
                             if (ClsFunction.Val(TDarsadTafkikarse.Text.Trim()) == 0)
                             {
-                                FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا ضریب را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا ضریب را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                 TDarsadTafkikarse.Focus();
                             }
                             else
                                 if (!ClsFunction.IsDate(TDateAsA2.Text))
                                 {
-                                    FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                    FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                     TDateAsA2.Focus();
                                 }
                                 else
                                     if (!ClsFunction.IsDate(TDateTaA2.Text) & TDateTaA2.Text.Trim() != "")
                                     {
-                                        FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                        FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                         TDateTaA2.Focus();
                                     }
                                     else
                                         if (string.Compare(TDateAsA2.Text, TDateTaA2.Text) == 1 & TDateTaA2.Text.Trim() != "")
                                         {
-                                            FarsiMessageBox.MsgBox.ShowMessage((int)0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                            FarsiMessageBox.MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                             TDateAsA2.Focus();
                                         }
                                         else
@@ -77,7 +77,7 @@ namespace Bravara
                                             DataTable TblAunt = new DataTable();
                                             if (flagC == "0")
                                             {
-                                                System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage((int)0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                                System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                                 if (results != System.Windows.Forms.DialogResult.Yes)
                                                 {
                                                     CoKA.Focus();
@@ -118,7 +118,7 @@ namespace Bravara
                     {
                         if (flagC == "0")
                         {
-                            FarsiMessageBox.MsgBox.ShowMessage((int)0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                            FarsiMessageBox.MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         }
                         return;
                     }
@@ -126,30 +126,30 @@ namespace Bravara
             }
             if (CodeList == 0)
             {
-                FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
             else
                 if (ClsFunction.Val(TMabMetr.Text.Trim()) == 0)
                 {
-                    FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا مبلغ را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا مبلغ را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     TMabMetr.Focus();
                 }
                 else
                     if (!ClsFunction.IsDate(TDateAsA3.Text))
                     {
-                        FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         TDateAsA3.Focus();
                     }
                     else
                         if (!ClsFunction.IsDate(TDateTaA3.Text) & TDateTaA3.Text.Trim() != "")
                         {
-                            FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                            FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                             TDateTaA3.Focus();
                         }
                         else
                             if (string.Compare(TDateAsA3.Text, TDateTaA3.Text) == 1 & TDateTaA3.Text.Trim() != "")
                             {
-                                FarsiMessageBox.MsgBox.ShowMessage((int)0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                FarsiMessageBox.MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                 TDateAsA3.Focus();
                             }
                             else
@@ -157,7 +157,7 @@ namespace Bravara
                                 DataTable TblAunt = new DataTable();
                                 if (flagC == "0")
                                 {
-                                    System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage((int)0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                                    System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                     if (results != System.Windows.Forms.DialogResult.Yes)
                                     {
                                         conoe2.Focus();
@@ -191,15 +191,15 @@ namespace Bravara
             TblAunt = ClsFunction.FunQry(false, "select Id from Table_ER_ZarayebList where  Id ='999999999'  ");
             if (TblAunt.Rows.Count > 0 & string.IsNullOrEmpty(TId.Text.Trim()))
             {
-                FarsiMessageBox.MsgBox.ShowMessage((int)0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                FarsiMessageBox.MsgBox.ShowMessage(0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
             else if (string.IsNullOrEmpty(Co1.Text.Trim()))
             {
-                FarsiMessageBox.MsgBox.ShowMessage((int)0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                FarsiMessageBox.MsgBox.ShowMessage(0, "کد بزرگتر از 9 رقم قابل ثبت نمی باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
             }
             else if (string.IsNullOrEmpty(TName.Text.Trim()))
             {
-                FarsiMessageBox.MsgBox.ShowMessage((int)0, "لطفا نام را وارد نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                FarsiMessageBox.MsgBox.ShowMessage(0, "لطفا نام را وارد نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 TName.Focus();
             }
             else
@@ -209,14 +209,14 @@ namespace Bravara
                 TblAunt1 = ClsFunction.FunQry(false, "select Id from Table_ER_ZarayebList where  Name = N'" + ClsFunction.toPersianSQL(TName.Text.Trim()) + "' and Id <>'" + TId.Text.Trim().Replace("'", "''") + "' ");
                 if (TblAunt1.Rows.Count > 0)
                 {
-                    FarsiMessageBox.MsgBox.ShowMessage((int)0, "نام فوق قبلا ثبت شده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    FarsiMessageBox.MsgBox.ShowMessage(0, "نام فوق قبلا ثبت شده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                     TName.Focus();
                 }
                 else
                 {
                     if (TId.Enabled)
                     {
-                        System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage((int)0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         if (results != System.Windows.Forms.DialogResult.Yes)
                         {
                             TName.Focus();
@@ -236,7 +236,7 @@ namespace Bravara
 
                     if (!TId.Enabled)
                     {
-                        System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage((int)0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        System.Windows.Forms.DialogResult results = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         if (results != System.Windows.Forms.DialogResult.Yes)
                         {
                             TName.Focus();
