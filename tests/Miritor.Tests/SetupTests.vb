@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Miritor
 
-' The council's setup jobs of issue 31: the fiscal year's licence check, posts, work-time items,
+' The council's setup jobs: the fiscal year's licence check, posts, work-time items,
 ' employer commitments, the severance reserve's account and the staff's attachments.
 Partial Public Class PayrollTests
     ' "مدیریت سال مالی": a new year of the council is refused while the company holds no council
