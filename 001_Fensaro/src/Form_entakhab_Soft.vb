@@ -72,6 +72,7 @@ Public Class Form_entakhab_Soft
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub Form_Entekhabe_Deh_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -99,8 +100,12 @@ Public Class Form_entakhab_Soft
                 DataGridView1.EndEdit()
             Catch ex As Exception
             End Try
-            ' The first checked row from the top wins. Later checks are ignored, and if nothing is
-            ' checked tt1 keeps its old text.
+            ' The current row wins if it is checked; otherwise the first checked row from the top
+            ' wins. Later checks are ignored, and if nothing is checked tt1 keeps its old text.
+            If DataGridView1.CurrentRow IsNot Nothing AndAlso DataGridView1.CurrentRow.Cells(1).Value = True Then
+                Frm_ListMostariyan.tt1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                Exit Sub
+            End If
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
                 If DataGridView1.Rows(i).Cells(1).Value = True Then
                     Frm_ListMostariyan.tt1.Text = Trim(DataGridView1.Rows(i).Cells(0).Value.ToString)
@@ -123,8 +128,8 @@ Public Class Form_entakhab_Soft
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Try
             DataGridView1.CurrentRow.Cells(1).Value = True
-            ' EndEdit commits the check so entakhab can read it. If an earlier row is already
-            ' checked, that row is written instead.
+            ' EndEdit commits the check so entakhab can read it. The current row is written even
+            ' if an earlier row is already checked.
             DataGridView1.EndEdit()
             entakhab()
             Try
