@@ -10,7 +10,7 @@ Partial Public Class Frm_EP_Company1
         If DeleteToolStripButton.Enabled = False Then Exit Sub
         Dim dt As New DataTable
         dt = New DataTable
-        dt = modPublic.objDbfunctions.FunQry_Sys(" select * from FrmFlagShow where FrmName='Frm_main'  and   CodeKarbar <>" & Frm_vorod.t1.Text.Trim & "  ", DataType.DataTable)
+        dt = modPublic.objDbfunctions.FunQry_Sys(" select * from FrmFlagShow where FrmName='Frm_main'  and   CodeKarbar <>'" & SqlLiteral(Frm_vorod.t1.Text.Trim) & "'  ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Dim k1 As String, k2 As Integer
             k1 = ""
@@ -90,9 +90,12 @@ Partial Public Class Frm_EP_Company1
                     End Try
                 End If
                 Try
-                    modPublic.objDbfunctions.FunQry_Sys("DROP DATABASE " & QuoteDbName(Trim(t2.Text)), DataType.DataTable)
+                    Dim dropCommand As New SqlCommand("DROP DATABASE " & QuoteDbName(Trim(t2.Text)), set_data.con_Sys)
+                    dropCommand.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    PmsgBox.ShowMessage(1, "حذف بانک اطلاعاتی انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    db_show()
+                    Exit Sub
                 End Try
                 Dim fileee As String
                 fileee = Frm_vorod.buffer & "\Data\" & t2.Text.Trim & "\*.*"
@@ -340,7 +343,10 @@ Partial Public Class Frm_EP_Company1
                     set_data.con.Open()
 
                 Catch ex As Exception
-
+                    modPublic.id_shercat = 0
+                    Frm_main.ToolStripStatusLabel19.Text = ""
+                    PmsgBox.ShowMessage(1, "اتصال به بانک اطلاعاتی انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 SplashScreen111.noe = 4
