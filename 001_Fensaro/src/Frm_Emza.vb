@@ -130,7 +130,11 @@ Public Class Frm_Emza
             .Title = "مسیر و فایل مورد نظر را انتخاب نمائید"
         End With
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            crobPictureBox.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Dim oldImage As Image = crobPictureBox.Image
+            Using fileImage As Image = Image.FromFile(OpenFileDialog1.FileName)
+                crobPictureBox.Image = New Bitmap(fileImage)
+            End Using
+            If oldImage IsNot Nothing AndAlso oldImage IsNot PreviewPictureBox.Image Then oldImage.Dispose()
             set_pic(crobPictureBox.Image)
         End If
     End Sub
@@ -148,7 +152,7 @@ Public Class Frm_Emza
                 oSize = im
                 .Height = (oSize.Height * Panel1.ClientSize.Width) / oSize.Width
                 .Width = Panel1.ClientSize.Width
-                If Panel1.ClientSize.Height > oSize.Height Then .Width -= SystemInformation.VerticalScrollBarWidth
+                If .Height > Panel1.ClientSize.Height Then .Width -= SystemInformation.VerticalScrollBarWidth
                 .Image = oSize
             End With
             Panel1.AutoScroll = True
@@ -161,6 +165,9 @@ Public Class Frm_Emza
 
     Sub set_pic(ByVal im As Image)
         crobPictureBox.SizeMode = PictureBoxSizeMode.AutoSize
+        h_wide = crobPictureBox.Width
+        h_high = crobPictureBox.Height
+        mg = im
     End Sub
 
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
@@ -326,7 +333,7 @@ Public Class Frm_Emza
         ' folder. The stored bytes are always PNG, whatever format was loaded.
         Dim bmp As New Bitmap(pic)
         Try
-            IO.File.Delete(Frm_vorod.buffer + "\" + "a.bmp")
+            IO.File.Delete(Frm_vorod.buffer + "\" + "aa.png")
         Catch ex As Exception
         End Try
 
@@ -348,6 +355,8 @@ Public Class Frm_Emza
         cmd.Connection = con_Sys
 
         Dim code_max As Integer = max_code()
+        Dim closeCmd As SqlCommand = Nothing
+        Dim tran As SqlTransaction = Nothing
         ' Insert or update depends only on whether a grid row is selected. dg_show clears the
         ' selection, so after reset the form always inserts. Clicking a row switches it to
         ' updating that row's id.
@@ -363,10 +372,10 @@ Public Class Frm_Emza
 
             Dim ss As String = MiladiToShamsi.tabdil(Year, Month, rz.Day)
 
-            ' Closes every open period of this user before the insert runs. If the insert then
-            ' fails, the period stays closed.
-            objDbfunctions.FunQry_Sys("update amza_karbar_dabirkhane set date_payan='" & ss & "' " & _
-                "where code_karbar='" & Val(t1.Text) & "' and  (date_payan='' or date_payan is null) ", DataType.DataTable)
+            ' Closes every open period of this user before the insert runs, in the same
+            ' transaction, so a failed insert leaves the period open.
+            closeCmd = New SqlCommand("update amza_karbar_dabirkhane set date_payan='" & ss & "' " & _
+                "where code_karbar='" & Val(t1.Text) & "' and  (date_payan='' or date_payan is null) ", con_Sys)
             cmd.CommandText = "insert into amza_karbar_dabirkhane (code_karbar, id, sharh, date_shore, date_payan, g_faal, amza)" & _
                 "values(@code_karbar, @id, @sharh, @date_shore, @date_payan, @g_faal, @amza)"
             cmd.Parameters.AddWithValue("@code_karbar", Trim(t1.Text))
@@ -385,8 +394,19 @@ Public Class Frm_Emza
 
 
         Try
+            If closeCmd IsNot Nothing Then
+                tran = con_Sys.BeginTransaction()
+                closeCmd.Transaction = tran
+                cmd.Transaction = tran
+                closeCmd.ExecuteNonQuery()
+            End If
             cmd.ExecuteNonQuery()
+            If tran IsNot Nothing Then tran.Commit()
         Catch ey As Exception
+            Try
+                If tran IsNot Nothing Then tran.Rollback()
+            Catch ex As Exception
+            End Try
             ShowMessage(1, "اطلاعات فوق صحیح نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End Try
@@ -463,7 +483,8 @@ Public Class Frm_Emza
     Private Sub crobPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles crobPictureBox.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                cropX = e.X : cropY = e.Y
+                cropX = e.X : cropY = e.Y : cropWidth = 0 : cropHeight = 0
+                If cropPen IsNot Nothing Then cropPen.Dispose()
                 cropPen = New Pen(cropPenColor, cropPenSize)
                 cropPen.DashStyle = Drawing2D.DashStyle.DashDotDot
                 Me.Cursor = Cursors.Cross
@@ -481,7 +502,9 @@ Public Class Frm_Emza
                 crobPictureBox.Refresh()
                 cropWidth = e.X - cropX
                 cropHeight = e.Y - cropY
-                crobPictureBox.CreateGraphics.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                Using g As Graphics = crobPictureBox.CreateGraphics
+                    g.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                End Using
 
             End If
         Catch ex As Exception
@@ -514,6 +537,8 @@ Public Class Frm_Emza
                 g_dest.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                 ' Crop the image. 
                 g_dest.DrawImage(b, 0, 0, cropedArea, GraphicsUnit.Pixel)
+                g_dest.Dispose()
+                b.Dispose()
                 ' Only the preview changes here. The main image is replaced when the Crop button
                 ' is pressed.
                 PreviewPictureBox.Image = cropBitmap
