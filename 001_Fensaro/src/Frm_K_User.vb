@@ -55,6 +55,8 @@ Public Class Frm_K_User
         Try
             com.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return
         End Try
         Try
             If File.Exists(Frm_vorod.buffer & "\calriro.exe") Then
@@ -89,23 +91,30 @@ Public Class Frm_K_User
         Catch ex As Exception
 
         End Try
-        objDbfunctions.FunQry_Sys(" delete  from VorodAll  where IdKarbar='" & Replace(TextBox1.Text, "'", "''") & "'", ClsFunction.DataType.DataTable)
+        Dim tran As SqlTransaction = con_Sys.BeginTransaction()
+        Try
+            Dim comDel As New SqlClient.SqlCommand(" delete  from VorodAll  where IdKarbar=@IdKarbar", con_Sys, tran)
+            comDel.Parameters.AddWithValue("@IdKarbar", TextBox1.Text)
+            comDel.ExecuteNonQuery()
 
-        If Frm_tarif_karbarDehyari1.list.Count > 0 Then
-            Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Clear()
-            For ro As Integer = 0 To Frm_tarif_karbarDehyari1.list.Count - 1
-                Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Add(Frm_tarif_karbarDehyari1.list(ro).IdKarbar, Frm_tarif_karbarDehyari1.list(ro).Sys, Frm_tarif_karbarDehyari1.list(ro).Menu, Frm_tarif_karbarDehyari1.list(ro).ZirMenu, Frm_tarif_karbarDehyari1.list(ro).Noe)
-            Next
-            If Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Count > 0 Then
-                Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(con_Sys)
-                    bulkCopy.DestinationTableName = "dbo.VorodAll"
-                    Try
+            If Frm_tarif_karbarDehyari1.list.Count > 0 Then
+                Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Clear()
+                For ro As Integer = 0 To Frm_tarif_karbarDehyari1.list.Count - 1
+                    Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Add(Frm_tarif_karbarDehyari1.list(ro).IdKarbar, Frm_tarif_karbarDehyari1.list(ro).Sys, Frm_tarif_karbarDehyari1.list(ro).Menu, Frm_tarif_karbarDehyari1.list(ro).ZirMenu, Frm_tarif_karbarDehyari1.list(ro).Noe)
+                Next
+                If Frm_tarif_karbarDehyari1.dtVorodAll.Rows.Count > 0 Then
+                    Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(con_Sys, SqlBulkCopyOptions.Default, tran)
+                        bulkCopy.DestinationTableName = "dbo.VorodAll"
                         bulkCopy.WriteToServer(Frm_tarif_karbarDehyari1.dtVorodAll)
-                    Catch ex As Exception
-                    End Try
-                End Using
+                    End Using
+                End If
             End If
-        End If
+            tran.Commit()
+        Catch ex As Exception
+            tran.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return
+        End Try
         reset()
     End Sub
 
@@ -216,6 +225,8 @@ Public Class Frm_K_User
             Catch ex As Exception
             End Try
 
+            com.CommandText = " delete  from VorodAll  where IdKarbar=@code"
+            com.ExecuteNonQuery()
             objDbfunctions.FunQry_Sys("delete from UserD where Id='" & Val(TextBox1.Text) & "'", ClsFunction.DataType.DataTable)
             reset()
         End If
@@ -235,6 +246,8 @@ Public Class Frm_K_User
         If dt.Rows.Count > 0 Then
             If Val(dt.Rows(0).Item(0).ToString) = 99 Then
                 TextBox1.Text = 101
+            ElseIf Val(dt.Rows(0).Item(0).ToString) = 109 Then
+                TextBox1.Text = 111
             Else
                 TextBox1.Text = (Val(dt.Rows(0).Item(0).ToString) + 1)
             End If
