@@ -229,12 +229,12 @@ Partial Public Class Frm_ListMostariyan
             tt2.Text = ""
         End If
 
-        If tt1.Text.Trim = "مالی دهیاری" Or tt1.Text.Trim = "اطلاعات دهیاری و دبیرخانه" Then
+        If tt1.Text.Trim = "مالی دهیاری" Or tt1.Text.Trim = "اطلاعات دهیاری و دبیرخانه" Or tt1.Text.Trim = "اطلاعات دهیاری" Then
 
 
             LabelX20.Visible = True
             tt7.Visible = True
-            ' Grid column 28 and tt7 are shown only for these two product lines. tt7 is disabled
+            ' Grid column 28 and tt7 are shown only for these product lines. tt7 is disabled
             ' in both branches.
             DataGridView1.RootTable.Columns(28).Visible = True
 
@@ -346,7 +346,7 @@ Partial Public Class Frm_ListMostariyan
             str = " where GFaal='1' "
         End If
         ' The export is ordered by province, county, district and then user name.
-        sda = New SqlDataAdapter("select * from Table_MoshtariyanUserNameShow() as a  order by Ostan, Shahrestab, Bakhsh, UserName ", cone)
+        sda = New SqlDataAdapter("select * from Table_MoshtariyanUserNameShow() as a " & str & " order by Ostan, Shahrestab, Bakhsh, UserName ", cone)
         Try
             ' A failed query leaves dt empty, and an empty table exports nothing.
             sda.Fill(dt)
