@@ -24,6 +24,7 @@ Partial Public Class Frm_jadavele_paye_sazman
     Private Sub Form_jadavele_paye_sazman_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
+            Exit Sub
         End If
         If e.KeyCode = Keys.F10 Then
             e.Handled = True
@@ -90,7 +91,12 @@ Partial Public Class Frm_jadavele_paye_sazman
         dt = objDbfunctions.FunQry(" SELECT * FROM d_chart   WHERE sath<>'-2'    ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable)
 
 
+        Dim placed(dt.Rows.Count) As Boolean
+        Dim added As Boolean = True
+        Do While added
+        added = False
         For i = 0 To dt.Rows.Count - 1
+            If placed(i) Then Continue For
 
             TreeView2.SelectedNode = Nothing
 
@@ -131,21 +137,26 @@ Partial Public Class Frm_jadavele_paye_sazman
                     Next
                 End If
 
-                ' If no parent node was found, this Add fails silently and the row is left out of
-                ' the tree.
+                ' If no parent node was found, this Add fails silently and the row waits for a
+                ' later pass; it is left out of the tree only if no pass finds its parent.
                 Try
                     TreeView2.SelectedNode.Nodes.Add(tn)
+                    placed(i) = True
+                    added = True
                 Catch ex As Exception
 
                 End Try
 
             Else
                 TreeView2.Nodes.Add(tn)
+                placed(i) = True
+                added = True
 
             End If
 
 
         Next
+        Loop
 
         t1.Text = max_shomare()
     End Sub
@@ -200,9 +211,9 @@ Partial Public Class Frm_jadavele_paye_sazman
     Private Sub Form_jadavele_paye_sazman_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Reads the j_payesazman permission flag for the user code typed in Frm_vorod.t1. A
-            ' False value closes the form.
+            ' False value closes the form; a user with no row (the seeded user has none) keeps it.
             dt = objDbfunctions.FunQry_Sys("SELECT  j_payesazman FROM vorod_dabirkhane where code='" & Val(My.Forms.Frm_vorod.t1.Text) & "'  ", ClsFunction.DataType.DataTable)
-            If dt.Rows(0)(0) = False Then
+            If dt.Rows.Count > 0 AndAlso dt.Rows(0)(0) = False Then
                 Me.Close()
             End If
             Me.TabControl1.SelectedTab = Me.TabItem7
