@@ -84,7 +84,7 @@ Partial Public Class Frm_jadavele_paye_sazman
             If te5.Enabled Then
                 te5.Focus()
             Else
-                te6.Focus()
+                te17.Focus()
             End If
 
         Else
