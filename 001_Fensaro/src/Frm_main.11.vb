@@ -441,7 +441,13 @@ Partial Public Class Frm_main
             calriro.set_narmafzar.NoeVorod = 0
             Me.Visible = True
         Catch ex As Exception
-
+            If Not Me.Visible Then
+                fm.Dispose()
+                calriro.set_data.code_dy = "0"
+                calriro.set_narmafzar.NoeVorod = 0
+                Me.Visible = True
+            End If
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
