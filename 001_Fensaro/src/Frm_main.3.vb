@@ -284,8 +284,8 @@ Partial Public Class Frm_main
             End If
             calriro.set_data.demo = set_data.demo
             calriro.set_data.takkarbar = set_data.takkarbar
-            ' Visible is restored only after the dialog returns. Because the Catch is empty, any
-            ' error also ends the method without a message.
+            ' Visible is restored after the dialog returns, or in the Catch when an error occurs,
+            ' where the error message is shown.
             Me.Visible = False
 
             frm_mali_shafrdari.ShowDialog()
@@ -293,7 +293,8 @@ Partial Public Class Frm_main
             frm_mali_shafrdari.Dispose()
             Me.Visible = True
         Catch ex As Exception
-
+            Me.Visible = True
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
