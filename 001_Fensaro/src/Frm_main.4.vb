@@ -6,8 +6,8 @@ Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Sets flag to '0' on every payroll table. The first failing update stops the rest without any
-    ''' message.
+    ''' Sets flag to '0' on every payroll table. The first failing update stops the rest and the
+    ''' exception is passed on to the caller.
     ''' </summary>
     Private Sub payrol()
         Try
@@ -66,6 +66,7 @@ Partial Public Class Frm_main
 
 
         Catch ex As Exception
+            Throw
         End Try
 
 
