@@ -48,23 +48,38 @@ Partial Public Class Frm_main
             End If
             Dim dt_kh As New DataTable
             dt_kh = DirectCast(objDbfunctions.FunQry_Sys(" SELECT  shercat,poshtiban,bazyabi,goflshabakae,karbaran,tagirramz,malishardari,hogog_dastmozd,dabirkhane,anbar,systemkh  FROM  User_set where code='" & Val(CType(Frm_vorod.t1, TextBox).Text) & "'", ClsFunction.DataType.DataTable), DataTable)
-            If dt_kh.Rows.Count < 1 Then Exit Sub
-            If dt_kh.Rows(0)("shercat") = False Then ToolStripMenuItem2.Enabled = False
-            If dt_kh.Rows(0)("systemkh") = False And set_narmafzar.SystemKh Then ButtonX13.Enabled = False
-            If dt_kh.Rows(0)("poshtiban") = False Then ToolStripMenuItem9.Enabled = False
-            If dt_kh.Rows(0)("bazyabi") = False Then ToolStripMenuItem10.Enabled = False
-            If dt_kh.Rows(0)("goflshabakae") = False Then ToolStripMenuItem12.Enabled = False
-            If dt_kh.Rows(0)("karbaran") = False Then ToolStripMenuItem7.Enabled = False
-            If dt_kh.Rows(0)("tagirramz") = False Then ToolStripMenuItem4.Enabled = False
-            If dt_kh.Rows(0)("malishardari") = False Then
-                BtnHesabShahr.Enabled = False
-                BtnHesabSazman.Enabled = False
-                BtnHesabDeh.Enabled = False
+            ' A user saved in the users window has no User_set row and keeps every item.
+            If dt_kh.Rows.Count > 0 Then
+                If dt_kh.Rows(0)("shercat") = False Then ToolStripMenuItem2.Enabled = False
+                If dt_kh.Rows(0)("systemkh") = False And set_narmafzar.SystemKh Then ButtonX13.Enabled = False
+                If dt_kh.Rows(0)("poshtiban") = False Then ToolStripMenuItem9.Enabled = False
+                If dt_kh.Rows(0)("bazyabi") = False Then ToolStripMenuItem10.Enabled = False
+                If dt_kh.Rows(0)("goflshabakae") = False Then ToolStripMenuItem12.Enabled = False
+                If dt_kh.Rows(0)("karbaran") = False Then ToolStripMenuItem7.Enabled = False
+                If dt_kh.Rows(0)("tagirramz") = False Then ToolStripMenuItem4.Enabled = False
+                If dt_kh.Rows(0)("malishardari") = False Then
+                    BtnHesabShahr.Enabled = False
+                    BtnHesabSazman.Enabled = False
+                    BtnHesabDeh.Enabled = False
+                End If
+                If dt_kh.Rows(0)("hogog_dastmozd") = False Then BtnHogog.Enabled = False
+                If dt_kh.Rows(0)("dabirkhane") = False Then BtnDabirkhane.Enabled = False
+                If dt_kh.Rows(0)("anbar") = False Then ButtonX2.Enabled = False
             End If
-            If dt_kh.Rows(0)("hogog_dastmozd") = False Then BtnHogog.Enabled = False
-            If dt_kh.Rows(0)("dabirkhane") = False Then BtnDabirkhane.Enabled = False
-            If dt_kh.Rows(0)("anbar") = False Then ButtonX2.Enabled = False
         Catch ex As Exception
+            ToolStripMenuItem2.Enabled = False
+            If set_narmafzar.SystemKh Then ButtonX13.Enabled = False
+            ToolStripMenuItem9.Enabled = False
+            ToolStripMenuItem10.Enabled = False
+            ToolStripMenuItem12.Enabled = False
+            ToolStripMenuItem7.Enabled = False
+            ToolStripMenuItem4.Enabled = False
+            BtnHesabShahr.Enabled = False
+            BtnHesabSazman.Enabled = False
+            BtnHesabDeh.Enabled = False
+            BtnHogog.Enabled = False
+            BtnDabirkhane.Enabled = False
+            ButtonX2.Enabled = False
         End Try
 '''''''''''''''''''deh''''''''''''''''''''''''
         If set_narmafzar.NoeMali = 3 Or set_narmafzar.system_InfoDeh Then
