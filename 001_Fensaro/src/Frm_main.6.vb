@@ -95,9 +95,10 @@ Partial Public Class Frm_main
                 SplashScreen11.NOE = 1
                 ' ShowDialog blocks until the splash closes, so the backups start only after that.
                 SplashScreen11.ShowDialog()
-                ' The chosen file itself receives the Fensaro_Sys backup. The company database
-                ' name in its file name only serves as the marker replaced for the other backups.
-                objDbfunctions.FunQry_Sys("Backup Database Fensaro_Sys to Disk='" & SaveFileDialog1.FileName.Replace("'", "''") & "'", ClsFunction.DataType.DataTable)
+                ' The splash (Bakup) has written the company database to the chosen file; the
+                ' Fensaro_Sys backup goes to the prepared path a. The company database name in the
+                ' chosen file name only serves as the marker replaced for the other backups.
+                objDbfunctions.FunQry_Sys("Backup Database Fensaro_Sys to Disk='" & a.Replace("'", "''") & "'", ClsFunction.DataType.DataTable)
                 ' The warehouse database is backed up only when SystemAV is set.
                 If SystemAV = True Then
                     Dim cmd As New SqlCommand
@@ -302,7 +303,8 @@ Partial Public Class Frm_main
             End If
             Visible = True
         Catch ex As Exception
-
+            Visible = True
+            ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -368,7 +370,7 @@ Partial Public Class Frm_main
                     frm_dabirkhane.ShowDialog()
                     Visible = True
                 Catch ex As Exception
-
+                    Visible = True
                 End Try
 
             End If
