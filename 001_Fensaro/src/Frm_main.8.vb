@@ -219,9 +219,10 @@ Partial Public Class Frm_main
                 ' This form stays hidden while the report form is open modally.
                 Me.Visible = False
                 fr.ShowDialog()
-                Me.Visible = True
             Catch ex As Exception
 
+            Finally
+                Me.Visible = True
             End Try
 
         Catch ex As Exception
