@@ -340,6 +340,8 @@ Partial Public Class Frm_main
 
 
         Catch ex As Exception
+            Me.Visible = True
+            MessageBox.Show(ex.Message)
 
         End Try
 
