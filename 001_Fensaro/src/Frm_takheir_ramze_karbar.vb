@@ -35,7 +35,7 @@ Public Class Frm_takheir_ramze_karbar
             e.Handled = True
             Me.ActiveControl = TextBox1
             TextBox2.SelectAll()
-        ElseIf (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter) And TextBox2.Text <> "" Then
+        ElseIf (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter) And TextBox3.Text <> "" Then
             e.Handled = True
             Me.ActiveControl = TextBox4
             TextBox4.SelectAll()
