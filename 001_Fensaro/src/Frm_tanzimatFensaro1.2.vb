@@ -53,13 +53,14 @@ Partial Public Class Frm_tanzimatFensaro1
         _SqlCommand.CommandType = CommandType.Text
         _SqlCommand.Parameters.AddWithValue("@system_daryaft", byte_arry)
 
-        ' A failed open or update is swallowed. The checkbox keeps its new state whether or not
-        ' the write happened.
+        ' If the open or update fails, the checkbox goes back to its previous state and the
+        ' error is shown.
         Try
             _SqlCommand.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            c1.Checked = Not c1.Checked
+            pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
