@@ -37,15 +37,15 @@ Partial Public Class Frm_tarif_karbar_mali
             DA.SelectCommand.Parameters.AddWithValue("@code", Val(TextBox1.Text))
 
             DA.SelectCommand.CommandType = CommandType.Text
-            ' A failed Fill is dropped here, and then no "vorod" table exists for the lookup on
-            ' the next lines.
+            ' A failed Fill is reported here. No "vorod" table then exists, and the form is
+            ' cleared as for a code with no matching row.
             Try
                 DA.Fill(ds, "vorod")
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
             Dim dt1 As DataTable = ds.Tables("vorod")
-            If dt1.Rows.Count > 0 Then
+            If dt1 IsNot Nothing AndAlso dt1.Rows.Count > 0 Then
                 ' These positional reads rely on the column order of SELECT *: index 1 is the
                 ' name, 2 is the encrypted password and 3 to 44 are a1 to a42. Adding or
                 ' reordering columns shifts every flag.
