@@ -162,10 +162,10 @@ Partial Public Class Frm_tarif_karbar_mali
                     End If
                 End If
                 If b = 3 Then
-                    ' Row 0 is not read in this mode, so a9 keeps whatever value it already had.
-                    a10 = DataGridView2.Rows(1).Cells(1).Value
-                    a11 = DataGridView2.Rows(2).Cells(1).Value
-                    a36 = DataGridView2.Rows(3).Cells(1).Value
+                    ' enter1 leaves the accounting voucher (a9) out in this mode, so row 0 is a10.
+                    a10 = DataGridView2.Rows(0).Cells(1).Value
+                    a11 = DataGridView2.Rows(1).Cells(1).Value
+                    a36 = DataGridView2.Rows(2).Cells(1).Value
                 End If
                 If b = 4 Then
                     a12 = DataGridView2.Rows(0).Cells(1).Value
