@@ -104,6 +104,10 @@ Partial Public Class Frm_tarif_karbar_mali
                     taraz_j = False
                     DataGridView2.CurrentRow.Selected = False
                 End If
+                If DataGridView1.CurrentRow.Cells(0).Value = "گزارش دسته چکها" Then
+                    a38 = False
+                    DataGridView2.CurrentRow.Selected = False
+                End If
                 If DataGridView1.CurrentRow.Cells(0).Value = "گزارش کاربران" Then
                     a41 = False
                     DataGridView2.CurrentRow.Selected = False
@@ -230,7 +234,7 @@ Partial Public Class Frm_tarif_karbar_mali
                     taraz_j = True
                     DataGridView2.CurrentRow.Selected = False
                 End If
-                ' Only the checking branch handles this group. It sets a38 together with b = 11,
+                ' The checking branch sets a38 together with b = 11,
                 ' the same pair that EntakhabHame sets.
                 If DataGridView1.CurrentRow.Cells(0).Value = "گزارش دسته چکها" Then
                     a38 = True
@@ -357,6 +361,7 @@ If CheckBox4.Checked = False Then
             a34 = False
             taraz_hasab_v = False
             taraz_j = False
+            a38 = False
             a41 = False
             daryaft = False
             nage = False
@@ -431,7 +436,7 @@ If CheckBox4.Checked = False Then
             a34 = True
             taraz_hasab_v = True
             taraz_j = True
-            ' a38 and b are assigned only in this checking branch, matching the checking branch of
+            ' b is assigned only in this checking branch, matching the checking branch of
             ' CheckBox1_Click.
             a38 = True
             b = 11
