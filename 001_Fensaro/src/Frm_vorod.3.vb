@@ -10,11 +10,12 @@ Partial Public Class Frm_vorod
 
     ''' <summary>
     ''' Replaces one company's personnel, insurance, education, decree and salary rows on the
-    ''' central server with the local rows. Every exception ends the method silently, so the caller
-    ''' gets no sign of failure.
+    ''' central server with the local rows. An exception before the remote deletes ends the method
+    ''' silently; one after them is passed on to the caller.
     ''' </summary>
     Public Sub ErsalKol2FensaroHogogSh()
 
+        Dim delDone As Boolean = False
         Try
 
             Dim dt_select_sal As New DataTable
@@ -37,7 +38,7 @@ Partial Public Class Frm_vorod
             code_sh = dt_select_sal.Rows(0)(1).ToString.Replace("'", "''")
             code_dy = dt_select_sal.Rows(0)(2).ToString.Replace("'", "''")
 
-            Dim c_Secretariat As New SqlConnection
+            Using c_Secretariat As New SqlConnection
             c_Secretariat.ConnectionString = "server=" & CentralServer & " ; database=CalriRoRADSh ;user id =YOUR_USER ; password=YOUR_PASSWORD "
             Try
                 c_Secretariat.Open()
@@ -86,6 +87,7 @@ Partial Public Class Frm_vorod
                 cmddel.CommandTimeout = 10000000
                 Try
                     cmddel.ExecuteNonQuery()
+                    delDone = True
                 Catch ex As Exception
                     Exit Sub
                 End Try
@@ -105,7 +107,7 @@ Partial Public Class Frm_vorod
                     bulkCopy.BulkCopyTimeout = 1000000
                     bulkCopy.DestinationTableName =
                         "dbo.p_ep_tahsilat"
-                    ' A failed write is swallowed and the next table is still copied. This
+                    ' A failed write is passed on, so later tables are not copied. This
                     ' company's rows in that remote table stay deleted until the next successful
                     ' run.
                     Try
@@ -116,6 +118,7 @@ Partial Public Class Frm_vorod
                         If Visible = True Then
 
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -136,6 +139,7 @@ Partial Public Class Frm_vorod
                         If Visible = True Then
 
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -156,6 +160,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -175,6 +180,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -192,6 +198,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -210,6 +217,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -227,6 +235,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -245,6 +254,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -265,6 +275,7 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
@@ -272,9 +283,9 @@ Partial Public Class Frm_vorod
 
 
             ' Unlike the other tables, there is no code_a filter here, so every local salary row
-            ' with sal_jari after 1398 is sent. If the remote id is an identity column,
+            ' with sal_jari after 1397 is sent. If the remote id is an identity column,
             ' SqlBulkCopy without KeepIdentity gives the rows new values.
-            dt = objDbfunctions.FunQryErsal(" select  code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Hogog  where  sal_jari>1398    " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select  code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Hogog  where  sal_jari>1397    " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -287,13 +298,14 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
             End If
             ' Back-pay rows are selected by sal_moaser, not sal_jari, matching the column used in
             ' the remote delete.
-            dt = objDbfunctions.FunQryErsal(" select code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, sal_moaser, mah_moaser, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Moavage  where  sal_moaser>1398    " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, sal_moaser, mah_moaser, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Moavage  where  sal_moaser>1397    " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -306,12 +318,15 @@ Partial Public Class Frm_vorod
                         ' Handle exception.
                         If Visible = True Then
                         End If
+                        Throw
 
                     End Try
                 End Using
             End If
 
+            End Using
         Catch ex As Exception
+            If delDone Then Throw
         End Try
     End Sub
 

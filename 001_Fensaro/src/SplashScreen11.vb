@@ -27,7 +27,11 @@ Public Class SplashScreen11
         Select Case noe
             Case 10
                 Frm_vorod.ErsalKol2FensaroSh()
-                Frm_vorod.ErsalKol2FensaroHogogSh()
+                Try
+                    Frm_vorod.ErsalKol2FensaroHogogSh()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             Case 5, 6
                 Frm_main.ErsalKol("")
         End Select
