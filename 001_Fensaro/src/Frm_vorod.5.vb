@@ -47,7 +47,7 @@ Partial Public Class Frm_vorod
             s3 = LineInput(1)
             FileClose(1)
         Catch ex As Exception
-
+            FileClose(1)
         End Try
 
         NameFensaroSys = s2
