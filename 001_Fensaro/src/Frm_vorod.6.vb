@@ -389,7 +389,9 @@ Partial Public Class Frm_vorod
     End Function
     Private Sub StartStop()
         Dim prc As New System.Diagnostics.Process
-        prc.StartInfo.FileName = "net start \Sql Server (SQLEXPRESS)\"
+        prc.StartInfo.FileName = "net"
+        prc.StartInfo.Arguments = "start ""Sql Server (SQLEXPRESS)"""
+        prc.Start()
         prc.WaitForExit()
     End Sub
 
