@@ -125,7 +125,7 @@ Partial Public Class Form_sanad_h
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
@@ -290,7 +290,7 @@ Partial Public Class Form_sanad_h
             Dim cmd0 As New SqlCommand
             cmd0.Connection = con
             'vazeat = 1 =estefade shode
-            cmd0.CommandText = " update moror_dasta_chek set vazeat=@vazeat   where code_gb ='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "'  and  code_kb ='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "'and code_mb ='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "' and  code_tb ='" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & "' and  code_t2b ='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "'   and sh_chek='" & max_sh_chek & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
+            cmd0.CommandText = " update moror_dasta_chek set vazeat=@vazeat   where code_gb ='" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & "'  and  code_kb ='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & "'and code_mb ='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "' and  code_tb ='" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & "' and  code_t2b ='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "'   and sh_chek='" & max_sh_chek & "' and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
             cmd0.CommandType = CommandType.Text
             cmd0.Parameters.AddWithValue("@vazeat", "1")
             cmd0.ExecuteNonQuery()
