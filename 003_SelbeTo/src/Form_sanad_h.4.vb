@@ -58,7 +58,7 @@ Partial Public Class Form_sanad_h
                 .CommandText = "update  sanad2 set chek=0 where code_s=" & Val(TextBox1.Text) & " and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and salmali=@salmali and r=" & Val(Trim(DataGridView1.Rows(r).Cells(17).Value.ToString)) & ""
                 .CommandType = CommandType.Text
                 .ExecuteNonQuery()
-                DataGridView1.CurrentRow.Cells(12).Value = False
+                DataGridView1.Rows(r).Cells(12).Value = False
             End With
         End If
     End Sub
