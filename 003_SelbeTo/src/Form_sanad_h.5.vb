@@ -12,6 +12,8 @@ Partial Public Class Form_sanad_h
         Try
 
             NameHesab = ""
+            ListBox1.Items.Clear()
+            TextBoxX1.Clear()
             ' The constant code_g and name_g columns keep the level columns at fixed indexes 2 to
             ' 9, which the ListBox lines below depend on. Accounts with code_g 6 or 7 match
             ' without the a, sh, b, da and dy filter.
@@ -82,7 +84,7 @@ Partial Public Class Form_sanad_h
         Try
             ' In column 2, a balance is shown only for a positive value, and it is narrowed to the
             ' row's group and sub-group.
-            If (DataGridView1.CurrentCell.ColumnIndex = 2) And (Val(DataGridView1.CurrentCell.Value.ToString) > 0) Then
+            If (DataGridView1.CurrentCell.ColumnIndex = 2) AndAlso (Val(DataGridView1.CurrentCell.Value.ToString) > 0) Then
                 Dim gorohCommand As New SqlClient.SqlCommand(" select mab_bad,mab_bas from sanad where date_s<=@date_s and salmali=@salmali and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 and code_goroh=@code_goroh and code_zirgoroh=@code_zirgoroh and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy")
                 gorohCommand.Parameters.AddWithValue("@date_s", Trim(TextBox2.Text))
                 gorohCommand.Parameters.AddWithValue("@code_goroh", Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString))
@@ -105,7 +107,7 @@ Partial Public Class Form_sanad_h
         Try
             ' The balance is blanked outside columns 1 and 2, or when the cell value is zero or
             ' empty.
-            If ((DataGridView1.CurrentCell.ColumnIndex <> 1) And (DataGridView1.CurrentCell.ColumnIndex <> 2)) Or Val(DataGridView1.CurrentCell.Value.ToString) = 0 Then
+            If ((DataGridView1.CurrentCell.ColumnIndex <> 1) And (DataGridView1.CurrentCell.ColumnIndex <> 2)) OrElse Val(DataGridView1.CurrentCell.Value.ToString) = 0 Then
                 TextBoxX3.Text = ""
             End If
         Catch ex As Exception
