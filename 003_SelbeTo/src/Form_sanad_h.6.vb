@@ -433,7 +433,7 @@ Partial Public Class Form_sanad_h
     End Sub
 
     Private Sub TextBoxX3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxX3.TextChanged
-        If Trim(Replace(TextBoxX3.Text, ",", "")) = "" Then Exit Sub
+        If Trim(Replace(TextBoxX3.Text, ",", "")) = "" Or Trim(Replace(TextBoxX3.Text, ",", "")) = "-" Then Exit Sub
         TextBoxX3.Text = Format(CDec(Replace(TextBoxX3.Text, ",", "")), "###,###,###,###,###,###,###,###")
         TextBoxX3.SelectionStart = Len(TextBoxX3.Text)
         If Trim(TextBoxX3.Text) = "0" Then
