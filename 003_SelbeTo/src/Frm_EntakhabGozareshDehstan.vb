@@ -108,6 +108,8 @@ Public Class Frm_EntakhabGozareshDehstan
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             End Using
             ' A change moves a row between the lists, so both grids are reloaded.
@@ -130,6 +132,10 @@ Public Class Frm_EntakhabGozareshDehstan
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    DbShow1()
+                    DbShow2()
+                    Exit Sub
                 End Try
             End Using
             ' This touches every dehyari row whose three other flags are '1', not only rows for
