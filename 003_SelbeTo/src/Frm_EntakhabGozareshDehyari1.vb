@@ -138,7 +138,8 @@ Public Class Frm_EntakhabGozareshDehyari1
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                    Exit Sub
                 End Try
             End Using
 
@@ -163,7 +164,8 @@ Public Class Frm_EntakhabGozareshDehyari1
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                    Exit Sub
                 End Try
             End Using
             ' This update is not limited to IdDeh or to the rows just added. It sets SabtDy on
