@@ -114,6 +114,8 @@ Public Class Frm_EntakhabGozareshSharstan
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             End Using
             ' Both grids are reloaded so the moved district leaves the left list and shows in the
@@ -140,6 +142,8 @@ Public Class Frm_EntakhabGozareshSharstan
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             End Using
             DbShow1()
