@@ -151,10 +151,10 @@ Partial Public Class Frm_GozareshTajmi
             Next
 
             ' After the loop, j equals dt.Rows.Count.
-            If (rp.Tables("tafrig").Rows.Count > j + 1 + 4) Then
-                rp.Tables("tafrig").Rows(j + 1 + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
-                rp.Tables("tafrig").Rows(j + 1 + 4).Item(6) = jam_oml
-                rp.Tables("tafrig").Rows(j + 1 + 4).Item(7) = jam_oml
+            If (rp.Tables("tafrig").Rows.Count > j + 4) Then
+                rp.Tables("tafrig").Rows(j + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
+                rp.Tables("tafrig").Rows(j + 4).Item(6) = jam_oml
+                rp.Tables("tafrig").Rows(j + 4).Item(7) = jam_oml
             Else
                 rp.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع كل اعتبارات عمراني روستا", 0, jam_oml, jam_oml, radif_t, "", "")
                 radif_t = radif_t + 1
