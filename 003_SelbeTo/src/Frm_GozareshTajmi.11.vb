@@ -149,13 +149,13 @@ Partial Public Class Frm_GozareshTajmi
                     jam_eatbar_omrani_rosta += Val(adp.Rows(i).Item(0).ToString)
                 End If
             Next i
-            ' After the loop, i equals adp.Rows.Count. The total therefore targets row Count+5,
-            ' one past the slot after the last item. When it is appended instead, it follows
+            ' After the loop, i equals adp.Rows.Count. The total therefore targets row Count+4,
+            ' the slot after the last item. When it is appended instead, it follows
             ' directly.
-            If dss.Tables("tafrig").Rows.Count > i + 1 + 4 Then
-                dss.Tables("tafrig").Rows(i + 1 + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
-                dss.Tables("tafrig").Rows(i + 1 + 4).Item(6) = jam_eatbar_omrani_rosta
-                dss.Tables("tafrig").Rows(i + 1 + 4).Item(7) = jam_eatbar_omrani_rosta
+            If dss.Tables("tafrig").Rows.Count > i + 4 Then
+                dss.Tables("tafrig").Rows(i + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
+                dss.Tables("tafrig").Rows(i + 4).Item(6) = jam_eatbar_omrani_rosta
+                dss.Tables("tafrig").Rows(i + 4).Item(7) = jam_eatbar_omrani_rosta
             Else
                 dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع كل اعتبارات عمراني روستا", 0, jam_eatbar_omrani_rosta, jam_eatbar_omrani_rosta, y, "", "")
                 y += 1
