@@ -462,8 +462,9 @@ Partial Public Class Frm_GozareshTajmi
                             sum_mojodi_aval_tafrig_p += Val(Math.Round(dtb.Rows(h)(0).ToString / 1000))
                         End If
                     Next
-                    ' After the For loop h equals dtb.Rows.Count, so with 5 rows the details use
-                    ' slots 3 to 7 and this total goes to slot 9. A row is overwritten only when
+                    h -= 1
+                    ' After the For loop h is set back to the last detail index, so with 5 rows the
+                    ' details use slots 3 to 7 and this total goes to slot 8. A row is overwritten only when
                     ' that many rows already exist; otherwise it is appended with the next order
                     ' number.
                     If amar_g.Tables("tafrig").Rows.Count > h + 1 + 3 Then
