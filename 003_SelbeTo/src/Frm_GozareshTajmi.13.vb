@@ -202,7 +202,7 @@ Partial Public Class Frm_GozareshTajmi
     End Sub
 
     Private Sub t13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tT13.KeyPress, tT14.KeyPress, tT17.KeyPress, tT18.KeyPress
-        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "€ Then" Then
+        If Not IsNumeric(e.KeyChar) And Not e.KeyChar = "€ Then" And Not e.KeyChar = ChrW(8) Then
             e.KeyChar = Chr(0)
         End If
     End Sub
