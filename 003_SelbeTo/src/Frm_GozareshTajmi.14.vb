@@ -107,10 +107,12 @@ Partial Public Class Frm_GozareshTajmi
             filter_tarikh = ""
         End If
 
-        ' Both fields must hold a number, with commas allowed as group separators, because CDec
-        ' raises an exception otherwise. For example, "1,250,000" becomes 1250000. A zero in
+        ' Both fields must hold a number, with commas allowed as group separators, or the filter
+        ' is skipped. For example, "1,250,000" becomes 1250000. A zero in
         ' either field turns the filter off.
-        If CDec(Replace(Trim(tT17.Text), ",", "")) > 0 And CDec(Replace(Trim(tT18.Text), ",", "")) > 0 Then
+        Dim mablagh1 As Decimal
+        Dim mablagh2 As Decimal
+        If Decimal.TryParse(Replace(Trim(tT17.Text), ",", ""), mablagh1) AndAlso Decimal.TryParse(Replace(Trim(tT18.Text), ",", ""), mablagh2) AndAlso mablagh1 > 0 AndAlso mablagh2 > 0 Then
             ' This compares the absolute balance. For example, debits of 500 and credits of 800
             ' give |500-800| = 300, which falls inside 100..400.
             filter_ghalam1 = " and abs(SUM(sanad2.mab_bad)- SUM(sanad2.mab_bas)) between " & CDec(Replace(Trim(tT17.Text), ",", "")) & " and " & CDec(Replace(Trim(tT18.Text), ",", ""))
