@@ -62,11 +62,11 @@ Partial Public Class Frm_GozareshTajmi
 
             Using bulkCopy As New SqlBulkCopy(set_data.con_Sys)
                 bulkCopy.DestinationTableName = "dbo.dehyarientekab"
-                ' Any exception from the write is discarded, so the form carries on even if no row
-                ' was stored.
+                ' Any exception from the write is shown to the user.
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -110,6 +110,7 @@ Partial Public Class Frm_GozareshTajmi
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -157,6 +158,7 @@ Partial Public Class Frm_GozareshTajmi
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -202,6 +204,7 @@ Partial Public Class Frm_GozareshTajmi
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -247,6 +250,7 @@ Partial Public Class Frm_GozareshTajmi
                 Try
                     bulkCopy.WriteToServer(dtIdDeh)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -277,6 +281,7 @@ Partial Public Class Frm_GozareshTajmi
             Try
                 bulkCopy.WriteToServer(dtIdDeh)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End Using
 
@@ -329,13 +334,14 @@ Partial Public Class Frm_GozareshTajmi
     Sub AddDehyari()
 
         dtIdDeh.Rows.Clear()
-        dtIdDeh.Rows.Add(IdDeh, IdO, IdSh, IdB, IdD, IdA, True, True, True, True, False, "4")
+        dtIdDeh.Rows.Add(IdDeh, IdO, IdSh, IdB, IdD, IdA, True, True, True, True, True, "5")
 
         Using bulkCopy As New SqlBulkCopy(set_data.con_Sys)
             bulkCopy.DestinationTableName = "dbo.dehyarientekab"
             Try
                 bulkCopy.WriteToServer(dtIdDeh)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End Using
 
