@@ -33,10 +33,10 @@ Partial Public Class Frm_GozareshTajmi
         str = ""
 
         ' The amount range applies only when both bounds are above zero. Either bound at zero
-        ' turns the filter off. Commas are stripped first, and CDec throws on empty or non-numeric
-        ' text. The bounds are compared with the absolute net, so the code_g 5 sign flip does not
+        ' turns the filter off. Commas are stripped first, and empty or non-numeric text also
+        ' turns the filter off. The bounds are compared with the absolute net, so the code_g 5 sign flip does not
         ' change which rows pass.
-        If CDec(Replace(Trim(tb3.Text), ",", "")) > 0 And CDec(Replace(Trim(tb4.Text), ",", "")) > 0 Then
+        If IsNumeric(Replace(Trim(tb3.Text), ",", "")) AndAlso IsNumeric(Replace(Trim(tb4.Text), ",", "")) AndAlso CDec(Replace(Trim(tb3.Text), ",", "")) > 0 AndAlso CDec(Replace(Trim(tb4.Text), ",", "")) > 0 Then
             str = " and  abs(SUM(dbo.sanad2.mab_bad - dbo.sanad2.mab_bas)) >= " & CDec(Replace(Trim(tb3.Text), ",", "")) & " and abs(SUM(dbo.sanad2.mab_bad - dbo.sanad2.mab_bas)) <= " & CDec(Replace(Trim(tb4.Text), ",", "")) & ""
         Else
             str = ""
