@@ -176,6 +176,9 @@ Partial Public Class Frm_GozareshTajmi
         rep.SetParameterValue("Sal", set_data.id_salmali)
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
     End Sub
 #End Region
 #End Region
