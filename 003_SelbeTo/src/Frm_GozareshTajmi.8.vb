@@ -49,7 +49,7 @@ Partial Public Class Frm_GozareshTajmi
 
         If (c1.SelectedIndex = 0 Or c1.SelectedIndex = 4) And c2.SelectedIndex = 0 Then
 
-            Dim doc As New bodje_p_1
+            Using doc As New bodje_p_1
 
             ' chap_samat is true only while rep_set.seting runs and is reset right after. Keep the
             ' pair wrapped tightly around that one call so later code sees it false again.
@@ -111,11 +111,12 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 1 And c2.SelectedIndex = 0 Then
 
             ' The approved revenue layout. tatarikh is taken from date_mosavab.
-            Dim doc As New bodje_ms_1
+            Using doc As New bodje_ms_1
 
             chap_samat = True
             rep_set.seting(doc)
@@ -154,11 +155,12 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 2 And c2.SelectedIndex = 0 Then
 
             ' The motamem_p revenue layout. tatarikh is taken from date_motamem_p.
-            Dim doc As New bodje_mt_p_1
+            Using doc As New bodje_mt_p_1
 
             chap_samat = True
             rep_set.seting(doc)
@@ -193,11 +195,12 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 3 And c2.SelectedIndex = 0 Then
 
             ' The motamem revenue layout. tatarikh is taken from date_motamem.
-            Dim doc As New bodje_mt_1
+            Using doc As New bodje_mt_1
 
             chap_samat = True
             rep_set.seting(doc)
@@ -232,13 +235,14 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
 
         ' Sections 1 to 3 reuse the same layout for each stage. Only the code_k condition and the
         ' noe_form caption tell them apart.
         If (c1.SelectedIndex = 0 Or c1.SelectedIndex = 4) And c2.SelectedIndex = 1 Then
 
-            Dim doc As New bodje_p_3
+            Using doc As New bodje_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -285,10 +289,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 1 And c2.SelectedIndex = 1 Then
 
-            Dim doc As New bodje_ms_3
+            Using doc As New bodje_ms_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -328,10 +333,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 2 And c2.SelectedIndex = 1 Then
 
-            Dim doc As New bodje_mt_p_3
+            Using doc As New bodje_mt_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -370,10 +376,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 3 And c2.SelectedIndex = 1 Then
 
-            Dim doc As New bodje_mt_3
+            Using doc As New bodje_mt_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -413,13 +420,14 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
 
         ' Same as the code_k 1 blocks with code_k 2 and its caption. Any change to one section's
         ' filter has to be repeated in the matching blocks of the other two sections.
         If (c1.SelectedIndex = 0 Or c1.SelectedIndex = 4) And c2.SelectedIndex = 2 Then
 
-            Dim doc As New bodje_p_3
+            Using doc As New bodje_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -460,10 +468,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 1 And c2.SelectedIndex = 2 Then
 
-            Dim doc As New bodje_ms_3
+            Using doc As New bodje_ms_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -503,10 +512,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 2 And c2.SelectedIndex = 2 Then
 
-            Dim doc As New bodje_mt_p_3
+            Using doc As New bodje_mt_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -545,10 +555,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 3 And c2.SelectedIndex = 2 Then
 
-            Dim doc As New bodje_mt_3
+            Using doc As New bodje_mt_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -587,13 +598,14 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
 
         ' Same as the code_k 1 blocks with code_k 3 and its caption. Keep its filters in step with
         ' the other sections.
         If (c1.SelectedIndex = 0 Or c1.SelectedIndex = 4) And c2.SelectedIndex = 3 Then
 
-            Dim doc As New bodje_p_3
+            Using doc As New bodje_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -634,10 +646,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 1 And c2.SelectedIndex = 3 Then
 
-            Dim doc As New bodje_ms_3
+            Using doc As New bodje_ms_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -677,10 +690,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 2 And c2.SelectedIndex = 3 Then
 
-            Dim doc As New bodje_mt_p_3
+            Using doc As New bodje_mt_p_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -719,10 +733,11 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
         If c1.SelectedIndex = 3 And c2.SelectedIndex = 3 Then
 
-            Dim doc As New bodje_mt_3
+            Using doc As New bodje_mt_3
 
             chap_samat = True
             rep_set.seting(doc)
@@ -761,6 +776,7 @@ Partial Public Class Frm_GozareshTajmi
                 doc.PrintToPrinter(1, True, 1, 1000)
             End If
 
+            End Using
         End If
       
     End Sub
