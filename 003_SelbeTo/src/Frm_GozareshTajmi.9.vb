@@ -155,12 +155,12 @@ Partial Public Class Frm_GozareshTajmi
                 End If
             Next
             ' After the For loop, j equals dt.Rows.Count, so the total lands at index Rows.Count +
-            ' 5.
-            If CoTafrigRep.Tables("tafrig").Rows.Count > j + 1 + 4 Then
-                CoTafrigRep.Tables("tafrig").Rows(j + 1 + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
-                CoTafrigRep.Tables("tafrig").Rows(j + 1 + 4).Item(6) = k
-                CoTafrigRep.Tables("tafrig").Rows(j + 1 + 4).Item(7) = k
-                CoTafrigRep.Tables("tafrig").Rows(j + 1 + 4).Item(10) = ""
+            ' 4.
+            If CoTafrigRep.Tables("tafrig").Rows.Count > j + 4 Then
+                CoTafrigRep.Tables("tafrig").Rows(j + 4).Item(4) = "جمع كل اعتبارات عمراني روستا"
+                CoTafrigRep.Tables("tafrig").Rows(j + 4).Item(6) = k
+                CoTafrigRep.Tables("tafrig").Rows(j + 4).Item(7) = k
+                CoTafrigRep.Tables("tafrig").Rows(j + 4).Item(10) = ""
             Else
                 CoTafrigRep.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع كل اعتبارات عمراني روستا", 0, k, k, i, "", "")
                 i = i + 1
