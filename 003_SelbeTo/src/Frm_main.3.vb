@@ -71,10 +71,11 @@ Partial Public Class Frm_main
         End Try
 
 
-        ' Copies every CodeDy '00' row of 1396 into 1397, changing only Salmali. The three copies
+        ' Copies every CodeDy '00' row of 1396 into 1397, changing only Salmali, when 1397 has no
+        ' such rows yet. The three copies
         ' must stay in year order, since each one reads the year the previous one wrote.
-        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1397 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1396) ", ClsFunction.DataType.DataTable)
-        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1398 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1397) ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1397 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1396) AND NOT EXISTS (SELECT 1 FROM Coding WHERE (CodeDy = N'00') AND (Salmali = 1397)) ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1398 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1397) AND NOT EXISTS (SELECT 1 FROM Coding WHERE (CodeDy = N'00') AND (Salmali = 1398)) ", ClsFunction.DataType.DataTable)
 
 
         ' CurrentDirectory is the process working directory, which can differ from the folder of
@@ -83,13 +84,14 @@ Partial Public Class Frm_main
 
         ' This must run after the 1397 and 1398 copies, because it reads the rows they just wrote.
         ' In one load a 1396 row is carried into 1397, 1398 and 1399.
-        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1399 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1398) ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" insert  into Coding  select  CodeA, CodeSh, CodeB, CodeDa, CodeDy,1399 Salmali, CodeG, CodeK, CodeM, CodeT1, CodeT2, CodeH, Name, Sath, Sabt FROM            Coding WHERE        (CodeDy = N'00') AND (Salmali = 1398) AND NOT EXISTS (SELECT 1 FROM Coding WHERE (CodeDy = N'00') AND (Salmali = 1399)) ", ClsFunction.DataType.DataTable)
 
 
+        Try
         ' ACE opens the .xls workbook. HDR=YES takes the first row of each sheet as column names,
         ' which the code relies on (code_g, name_t2 and the others). IMEX=1 reads mixed-type
-        ' columns as text. A missing file or sheet makes Fill throw, and this method does not
-        ' catch it, so no later year is loaded.
+        ' columns as text. A missing file or sheet makes Fill throw, and the rest of the import
+        ' is skipped, so no later year is loaded.
         Dim connexcel As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & path & "\1399.xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
         Dim dtTafsili2 As DataTable = New DataTable()
         Dim cmdTafsili2 As OleDbDataAdapter = New OleDb.OleDbDataAdapter("Select * From [tafsili_hasab2$]", connexcel)
@@ -415,6 +417,10 @@ Partial Public Class Frm_main
             objDbfunctions.FunQry("delete from  Coding where CodeDy='00' and Salmali='1402'  ", ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry(SQlCodeTafsili2, ClsFunction.DataType.DataTable)
         End If
+
+        Catch ex As Exception
+
+        End Try
 
         Dim dtsal = New DataTable
         ' The user id has its single quotes doubled before it goes into the query. The flags are
