@@ -49,14 +49,16 @@ Partial Public Class Frm_main
                 ' the wrong columns or the write fails.
                 Using Bulk As New SqlBulkCopy(set_data.con)
                     Bulk.DestinationTableName = "sanad1"
-                    ' A failed write is only printed to the console and the loop carries on with
-                    ' the next table and the next administration. Each table is written on its own
+                    ' A failed write is shown to the user and ends the copy, so no later table or
+                    ' administration is written. Each table is written on its own
                     ' with no shared transaction, so tables already written for this
                     ' administration stay written.
                     Try ' Write from the source to the destination.
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -73,6 +75,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -91,6 +95,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -105,6 +111,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -118,6 +126,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -134,6 +144,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -150,6 +162,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -165,6 +179,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -177,6 +193,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -191,6 +209,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -205,6 +225,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -221,6 +243,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -235,6 +259,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -249,6 +275,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -263,6 +291,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -275,6 +305,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -289,6 +321,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -301,6 +335,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -313,6 +349,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -327,6 +365,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -342,6 +382,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -356,6 +398,8 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -370,12 +414,14 @@ Partial Public Class Frm_main
                         Bulk.WriteToServer(dts)
                     Catch ex As Exception
                         Console.WriteLine(ex.Message)
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
 
         Next
-        ' This is shown after the loop whether or not any write failed, and also when no
+        ' This is shown after the loop only when no write failed, and also when no
         ' administration was selected.
         MessageBox.Show("ok")
 
