@@ -217,6 +217,13 @@ Partial Public Class Frm_main
                     Dim _SqlBLT As New Data.SqlClient.SqlBulkCopy(set_data.con)
                     Try
                         _SqlBLT.DestinationTableName = "Ersal"
+                        Try
+                            _SqlBLT.WriteToServer(_dtb)
+                        Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, "ارسال انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                            Exit Sub
+                        Finally
+                        End Try
                     Finally
                         If Not _SqlBLT Is Nothing Then
                             CType(_SqlBLT, IDisposable).Dispose()
