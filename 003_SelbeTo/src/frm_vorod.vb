@@ -13,7 +13,7 @@ Public Class Frm_vorod
     Public NameFensaroSys As String
 
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
-        If (Val(t1.Text) = 110 And Trim(t3.Text) = "<master-password>") Or (demo And t1.Text.Trim = "") Then
+        If demo And t1.Text.Trim = "" Then
         Else
             Dim dt As New DataTable
             dt = objDbfunctions.FunQry_Sys("SELECT name FROM User_Sys where code='" & Val(t1.Text) & "' " & " and ramze='" & Replace(Encryptor.EncryptText(Trim(t3.Text), "<password-key>"), "'", "''") & "'", ClsFunction.DataType.DataTable)
@@ -50,6 +50,7 @@ Public Class Frm_vorod
             End If
             FileClose(1)
         Catch ex As Exception
+            FileClose(1)
         End Try
 
         Call set_user_pasword()
@@ -168,11 +169,8 @@ Public Class Frm_vorod
         If dt.Rows.Count > 0 Then
             id_shercat = Val(dt.Rows(0).Item(0).ToString)
             Frm_main.ToolStripStatusLabel19.Text = Trim(dt.Rows(0).Item(1).ToString)
-            Try
-                con.ConnectionString = "server=" & sting1 & "; database=" & Trim(dt.Rows(0).Item(2).ToString) & " ;user id =" & user_name & " ; password=" & user_pas & " "
-                con.Open()
-            Catch ex As Exception
-            End Try
+            ' con stays on CalriRoRAD; the company's database is named for the queries that join it, as in shabake.
+            DatabaseName = Trim(dt.Rows(0).Item(2).ToString)
         Else
             id_shercat = 0
             Frm_main.ToolStripStatusLabel19.Text = ""
