@@ -220,10 +220,10 @@ Partial Public Class A_Frm_sal_mali
                     If Val(dt_tem.Rows(0).Item(1).ToString) < 10 Then
                         TextBoxX3.Text = Val(dt_tem.Rows(0).Item(0).ToString) & "/0" & Val(dt_tem.Rows(0).Item(1).ToString) & "/01"
 
-                        If IsDate(tabdil(Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/30")) Then
-                            TextBoxX4.Text = Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/30"
+                        If IsDate(tabdil(Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4))) & "/12/30")) Then
+                            TextBoxX4.Text = Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4))) & "/12/30"
                         Else
-                            TextBoxX4.Text = Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4)) + 1) & "/12/29"
+                            TextBoxX4.Text = Trim(Val(Mid(dt_tem.Rows(0).Item(0).ToString, 1, 4))) & "/12/29"
                         End If
                     Else
                         TextBoxX3.Text = Val(dt_tem.Rows(0).Item(0).ToString) & "/" & Val(dt_tem.Rows(0).Item(1).ToString) & "/01"
@@ -250,7 +250,7 @@ Partial Public Class A_Frm_sal_mali
 
             ' For an unsaved code, the name of the year with the highest code below it is offered
             ' as the previous year.
-            dt1 = objDbfunctions.FunQry("SELECT name from sal_mali where code in (select  max(code)  from p_sal_mali " & _
+            dt1 = objDbfunctions.FunQry("SELECT name from p_sal_mali where code in (select  max(code)  from p_sal_mali " & _
                                         "   where code < " & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
             Me.ComboBox1.Items.Clear()
             If dt1.Rows.Count > 0 Then
