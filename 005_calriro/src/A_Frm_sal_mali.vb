@@ -87,6 +87,7 @@ Partial Public Class A_Frm_sal_mali
             Try
                 dt = objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
             Catch ex As Exception
+                Return False
             End Try
 
             If dt.Rows.Count > 0 Then
