@@ -478,7 +478,7 @@ Partial Class Form_Daftare_Vabaste1
         Me.ComboBox7.Name = "ComboBox7"
         Me.ComboBox7.Size = New System.Drawing.Size(278, 21)
         Me.ComboBox7.TabIndex = 52
-        Me.ComboBox7.Text = "اسناد موقت"
+        Me.ComboBox7.Text = "براساس شماره سند"
         'TextBox3
         Me.TextBox3.BackColor = System.Drawing.Color.White
         Me.TextBox3.Border.Class = "TextBoxBorder"
