@@ -663,7 +663,7 @@ Partial Public Class Form_Amare_Mahane
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
