@@ -56,6 +56,7 @@ Partial Public Class Form_Budget_ManabeMasaref
                 Try
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End Try
 
@@ -140,6 +141,7 @@ Partial Public Class Form_Budget_ManabeMasaref
                 Try
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End Try
                 db_show()
