@@ -39,6 +39,7 @@ Partial Public Class Form_Budget_ManabeMasaref
 
                 If ((Not DastrasiKarbaranJadid) And (set_data.dtab.Rows(0)("budje_p_s") = False) And (Val(set_data.code) <> 110)) Then
                     Me.Close()
+                    Exit Sub
                 End If
 
             End If
