@@ -319,6 +319,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             appXL.ActiveWorkbook.Close(False)
             appXL = Nothing
         End If
+        System.Threading.Thread.CurrentThread.CurrentCulture = A2
     End Sub
 
 End Class
