@@ -34,8 +34,8 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
         Dim arData(,) As Object
 
         ' Two header rows come before the data rows. The range at cel2 is sized to the first
-        ' dimension of this array, Rows.Count+1 rows.
-        ReDim arData(jadval.Rows.Count, jadval.Columns.Count - 1)
+        ' dimension of this array, Rows.Count+2 rows.
+        ReDim arData(jadval.Rows.Count + 1, jadval.Columns.Count - 1)
         arData(0, 0) = "BgtCode_Level3".ToUpper
         arData(0, 1) = "BgtTitle_Level3".ToUpper
         arData(0, 2) = "AmalkardeSale_2".ToUpper
@@ -86,8 +86,8 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
         Dim excelSheet As Object
         excelSheet = excelwb.Worksheets(1)
 
-        ' For 9 columns and 50 data rows this gives "A1:I51".
-        Dim cel2 As String = String.Format("A1:{0}{1}", strTemp, jadval.Rows.Count + 1)
+        ' For 9 columns and 50 data rows this gives "A1:I52".
+        Dim cel2 As String = String.Format("A1:{0}{1}", strTemp, jadval.Rows.Count + 2)
 
         ' The whole array is written in one COM call, which is far faster than writing cell by
         ' cell.
@@ -117,6 +117,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             excelApp.Quit()
             excelApp = Nothing
         End If
+        Thread.CurrentThread.CurrentCulture = culture
 
     End Sub
 
@@ -207,7 +208,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             Try
                 da.Fill(dtexcell)
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
 
         End If
@@ -241,9 +242,9 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
                         Dim SqlComm_b_p_d As New SqlClient.SqlCommand
 
                         SqlComm_b_p_d.Connection = setcon()
-                        ' The insert only runs when column 10 of the grid row with the same index
-                        ' is above zero.
-                        If Val(DataGridView1.Rows(i).Cells(10).Value.ToString.Replace(",", "").Replace("،", "")) > 0 Then
+                        ' The insert only runs when the approved amount in column 8 of the same
+                        ' Excel row is above zero.
+                        If Val(dtexcell.Rows(i).Item(8).ToString.Replace(",", "").Replace("،", "")) > 0 Then
 
                             ' A zero-amount row is inserted when none exists, so the update below
                             ' has a row to match.
@@ -272,7 +273,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
                                     SqlComm_b_p_d.ExecuteNonQuery()
 
                                 Catch ex As Exception
-
+                                    MsgBox(ex.Message, MsgBoxStyle.Critical)
                                 End Try
 
                             End If
@@ -318,7 +319,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             Next
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
         ' The grid and totals are reloaded even when reading or writing failed.
