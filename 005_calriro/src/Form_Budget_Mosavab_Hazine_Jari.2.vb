@@ -229,6 +229,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
         ' from oldCI at the end.
         Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         Dim ExcelApp As New excel.ApplicationClass
+        Try
         ExcelApp.UserControl = True
         ExcelApp.Workbooks.Add()
         Dim WorkSheet = ExcelApp.Sheets.Item(1)
@@ -268,17 +269,25 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The workbook is saved as .xlsx in the chosen folder. The file name uses the council
             ' name with the "دهیاری " prefix removed.
-            ExcelApp.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & "\" & set_data.name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx")
+            ExcelApp.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & "\" & set_data.name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب هزینه جاری " & NoeShahr & " سال " & sal.ToString & ".xlsx")
             ExcelApp.ActiveWorkbook.Close(False)
+            ExcelApp.Quit()
             ExcelApp = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             ' Cancelling the folder dialog discards the workbook without saving.
             ExcelApp.ActiveWorkbook.Close(False)
+            ExcelApp.Quit()
             ExcelApp = Nothing
         End If
-        Thread.CurrentThread.CurrentCulture = oldCI
+        Finally
+            If ExcelApp IsNot Nothing Then
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
+            End If
+            Thread.CurrentThread.CurrentCulture = oldCI
+        End Try
 
     End Sub
 
