@@ -37,7 +37,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
             Try
                 adp.Fill(tableL)
             Catch exp As Exception
-
+                System.Windows.Forms.MessageBox.Show(exp.Message)
             End Try
         End If
 
@@ -50,8 +50,9 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
             Dim dt_select As New DataTable
 
 
-            ' Row index 0 is the first row under the header, and this loop never reads it.
-            For i = 1 To tableL.Rows.Count - 1
+            ' Row index 0 is the first row under the header: a sheet's first budget line, or in a
+            ' sheet this form exported its titles row, whose code matches no account.
+            For i = 0 To tableL.Rows.Count - 1
 
                 ' Selection 0 means code_k=1 and any other selection means code_k=2. NoeMali 3
                 ' means code_g=7 and NoeMali 1 means code_g=8. The insert parameters below follow
@@ -164,7 +165,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari
             Next i
 
         Catch exp As Exception
-
+            System.Windows.Forms.MessageBox.Show(exp.Message)
         End Try
         Call dg_show()
         Call set_jammablag()
