@@ -267,7 +267,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
 
         flag = False
         Dim dt_flag As New DataTable
-        dt_s = objDbfunctions.FunQry("select flag_hazinejari_mosavab from budje_date  where ( flag_sabt_mosavab='1') and  code_a='" & code_a & "'  and code_sh='" & code_sh &
+        dt_flag = objDbfunctions.FunQry("select flag_hazinejari_mosavab from budje_date  where ( flag_sabt_mosavab='1') and  code_a='" & code_a & "'  and code_sh='" & code_sh &
                        "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & " ", ClsFunction.DataType.DataTable)
         dt_s = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where " & "FrmName='" & Me.Name.Trim & "'  and " &
                                   "CodeKarbar <>" & code & " and " &
