@@ -377,20 +377,24 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
             ' The file name is name_shercat with "دهیاری " removed, followed by NoeShahr and sal.
             _excel.ActiveWorkbook.SaveAs(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, name_shercat.Replace("دهیاری ", "") + " - بودجه مصوب درآمد " + NoeShahr + " سال " & sal.ToString & ".xlsx"))
             _excel.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
+            _excel.Quit()
             _excel = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             ' On cancel, the workbook is closed without saving.
             _excel.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
+            _excel.Quit()
             _excel = Nothing
         End If
+        Thread.CurrentThread.CurrentCulture = Culture
     End Sub
     ''' <summary>
-    ''' Imports amounts from an Excel file. It does nothing while sabt_form is True.
+    ''' Imports amounts from an Excel file. It does nothing while the import button is off (the
+    ''' approved budget registered or held by another user).
     ''' </summary>
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        If sabt_form = True Then Return
+        If ToolStripButton5.Enabled = False Then Return
         Dim FilePath As System.IO.FileInfo
         Try
             OpenFileDialog1.FileName = ""
