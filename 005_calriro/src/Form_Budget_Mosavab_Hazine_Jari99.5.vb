@@ -18,15 +18,15 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
             ' still refreshed below.
             da.Fill(dt)
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         Try
             Dim table_t As New DataTable
             Dim table_t_new As New DataTable
 
-            ' The loop starts at index 1, so the first data row under the header is never
-            ' imported.
+            ' The export writes two header rows: HDR=YES takes the first as column names, so row 0
+            ' is the captions row and the loop starts at index 1 with the first data row.
             For i As Integer = 1 To dt.Rows.Count - 1 Step 1
                 ' Index 0 of the combo selects code_k 1, any other index selects 2. NoeMali 3 maps
                 ' to code_g 7 and NoeMali 1 to code_g 8. The same mapping is repeated for the
@@ -150,6 +150,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
 
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         DG_Show()
         set_jammablag()
