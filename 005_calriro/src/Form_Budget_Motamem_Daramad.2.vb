@@ -29,12 +29,14 @@ Partial Public Class Form_Budget_Motamem_Daramad
 
 
     Private Sub TextBoxX20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxX20.KeyDown
-        Try
-            DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
-            Me.ActiveControl = DataGridView1
-            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
-        Catch ex As Exception
-        End Try
+        If (e.KeyCode = Keys.Enter) Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
+            Catch ex As Exception
+            End Try
+        End If
     End Sub
 
     Private Sub TextBoxX20_TextChanged(sender As Object, e As EventArgs) Handles TextBoxX20.TextChanged
