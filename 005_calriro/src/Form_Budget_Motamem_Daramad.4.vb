@@ -243,6 +243,7 @@ Partial Public Class Form_Budget_Motamem_Daramad
             oexcel.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath.TrimEnd("\"c) & "\" & set_data.name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx", , , , , , Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlNoChange)
 
             oexcel.ActiveWorkbook.Close(False)
+            oexcel.Quit()
             oexcel = Nothing
 
             GC.Collect()
@@ -250,9 +251,11 @@ Partial Public Class Form_Budget_Motamem_Daramad
         Else
             ' On cancel, the workbook is closed without saving.
             oexcel.ActiveWorkbook.Close(False)
+            oexcel.Quit()
             oexcel = Nothing
 
         End If
+        Thread.CurrentThread.CurrentCulture = oldCI
     End Sub
 
     Private Sub تنظیماتToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تنظیماتToolStripMenuItem.Click
