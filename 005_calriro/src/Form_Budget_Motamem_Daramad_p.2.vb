@@ -35,12 +35,14 @@ Partial Public Class Form_Budget_Motamem_Daramad_p
     End Sub
 
     Private Sub TextBoxX20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX20.KeyDown
-        Try
-            DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
-            Me.ActiveControl = DataGridView1
-            DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
-        Catch ex As Exception
-        End Try
+        If e.KeyCode = Keys.Enter Then
+            Try
+                DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
+                Me.ActiveControl = DataGridView1
+                DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(1)
+            Catch ex As Exception
+            End Try
+        End If
     End Sub
     Private Sub TextBoxX20_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX20.TextChanged
         TextBoxX20.Text = Format((Val(Replace(TextBoxX20.Text, "/", ""))), "####/##/##")
