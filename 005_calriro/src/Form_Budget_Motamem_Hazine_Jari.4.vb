@@ -222,7 +222,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari
 
         End If
 
-        Dim str As String = "select code_h,name_t2,'0' a mab,mab_motamem from budje_pishnahadi_hazinejari_show where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(set_data.id_salmali) & "" & sqltxt & "   order by code_h"
+        Dim str As String = "select code_h,name_t2,'0' as mab,mab_motamem from budje_pishnahadi_hazinejari_show where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(set_data.id_salmali) & "" & sqltxt & "   order by code_h"
         Dim dt As New DataTable
         dt = objDbfunctions.FunQry(str, DataType.DataTable)
         ' With no rows, Excel is never started.
@@ -273,14 +273,17 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari
             ' The file name drops the "دهیاری " prefix from the council name.
             exBook.SaveAs(Path.Combine(FolderBrowserDialog1.SelectedPath, set_data.name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx"))
             exApp.ActiveWorkbook.Close(False)
+            exApp.Quit()
             exApp = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             ' On cancel, the workbook is closed without saving.
             exApp.ActiveWorkbook.Close(False)
+            exApp.Quit()
             exApp = Nothing
         End If
+        Thread.CurrentThread.CurrentCulture = oldCI
     End Sub
 
 
