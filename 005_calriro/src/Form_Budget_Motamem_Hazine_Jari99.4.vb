@@ -337,7 +337,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari99
         Else : s = " and (code_g='" & CodeGHazine & "'  and code_k='2' ) "
 
         End If
-        Dim sql As String = "select code_h,name_t2,'0' a mab,mab_motamem from budje_pishnahadi_hazinejari_show " & _
+        Dim sql As String = "select code_h,name_t2,'0' as mab,mab_motamem from budje_pishnahadi_hazinejari_show " & _
          "where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & _
          "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & s & _
          "   order by code_h"
@@ -397,6 +397,7 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari99
 
 
                 xlApp.ActiveWorkbook.Close(False)
+                xlApp.Quit()
                 xlApp = Nothing
                 GC.Collect()
 
@@ -404,8 +405,10 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari99
             Else
                 ' On cancel, the workbook is closed without saving, so nothing is written to disk.
                 xlApp.ActiveWorkbook.Close(False)
+                xlApp.Quit()
                 xlApp = Nothing
             End If
+            Threading.Thread.CurrentThread.CurrentCulture = c
 
         End If
 
