@@ -78,7 +78,8 @@ Partial Public Class Frm_main
             Me.Visible = True
 
         Catch ex As Exception
-
+            Me.Visible = True
+            ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -132,7 +133,8 @@ Partial Public Class Frm_main
             Me.Visible = True
 
         Catch ex As Exception
-
+            Me.Visible = True
+            ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -239,15 +241,16 @@ Partial Public Class Frm_main
         Catch ex As Exception
 
         End Try
-        ' Resets NoeDeh and sets IdKarbar before dehclik reads them. Any exception from dehclik is
-        ' swallowed.
+        ' Resets NoeDeh and sets IdKarbar before dehclik reads them. An exception from dehclik
+        ' shows the window dehclik hid again, with the error.
         calriro.set_data.NoeDeh = 0
         IdKarbar = Trim(Frm_vorod.t1.Text)
         Try
 
             dehclik()
         Catch ex As Exception
-
+            Me.Visible = True
+            ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
