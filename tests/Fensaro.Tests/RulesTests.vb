@@ -280,7 +280,7 @@ End Class
 Public Class UserRightsTests
     ' With the option of the new rights (shercat.DastrasiKarbaranJadid, which no window writes) the
     ' users window's village accounting button opens the menu rights; ticking a menu there grants its
-    ' rights, which the user's save stores in VorodAll.
+    ' rights, which the user's save stores in VorodAll; deleting the user takes them away with it.
     <Fact>
     Public Sub SavingAUserStoresItsVillageMenuRights()
         SignedIn.Connect()
@@ -304,6 +304,11 @@ Public Class UserRightsTests
             Assert.True(rows.Rows.Count > 0, String.Join(" / ", shown))
             Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("ثبت اسناد", r("Menu").ToString))
             Assert.Contains(rows.Rows.Cast(Of DataRow), Function(r) r("ZirMenu").ToString = "سند حسابداری" AndAlso r("Noe").ToString = "ثبت")
+            shown = SignedIn.Through(Of Frm_K_User)(SignedIn.Field(SignedIn.Main, "ToolStripMenuItem7"), Sub(f)
+                SignedIn.SetText(f, "TextBox1", "904")
+                SignedIn.Press(SignedIn.Field(f, "ToolStripButton20"))
+            End Sub)
+            Assert.True(SignedIn.Sql(set_data.con_Sys, "select IdKarbar from VorodAll where IdKarbar=@p0", 904).Rows.Count = 0, String.Join(" / ", shown))
         Finally
             SignedIn.Sql(set_data.con_Sys, "update shercat set DastrasiKarbaranJadid=0 where id=@p0", modPublic.id_shercat)
             SignedIn.Sql(set_data.con_Sys, "delete from VorodAll where IdKarbar=@p0", 904)
