@@ -159,11 +159,11 @@ Public Class Frm_EntakhabGozareshBakhsh1
 
             Using sqlbulk As New SqlClient.SqlBulkCopy(set_data.con_Sys)
                 sqlbulk.DestinationTableName = "dbo.dehyarientekab"
-                ' A failed write is not reported, and the reload then shows both lists unchanged.
+                ' A failed write is shown to the user, and the reload then shows both lists unchanged.
                 Try
                     sqlbulk.WriteToServer(dtIdDeh)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 
@@ -197,7 +197,7 @@ Public Class Frm_EntakhabGozareshBakhsh1
                 Try
                     sqlbulk.WriteToServer(dtIdDeh)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Using
 

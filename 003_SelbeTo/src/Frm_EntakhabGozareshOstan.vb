@@ -70,6 +70,7 @@ Public Class Frm_EntakhabGozareshOstan
             Try
                 bulkCopy.WriteToServer(dtIdDeh)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End Using
         DbShow()
