@@ -52,6 +52,8 @@ Partial Public Class Frm_GozareshTajmi
                     ' Prints one copy, collated, pages 1 to 1000.
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
             If c11.SelectedIndex = 1 And c21.SelectedIndex = 0 Then
@@ -78,6 +80,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
 
@@ -103,6 +107,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
             If c11.SelectedIndex = 3 And c21.SelectedIndex = 0 Then
@@ -130,6 +136,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
             Dim tadadDey As String = ""
             ' tadadDey is "0" only when exactly one village row has SabtDy = '1'; no rows or
@@ -177,6 +185,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
 
             End If
 
@@ -219,6 +229,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
             If c11.SelectedIndex = 2 And c21.SelectedIndex = 1 Then
@@ -256,6 +268,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
             If c11.SelectedIndex = 3 And c21.SelectedIndex = 1 Then
@@ -293,6 +307,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
             If c21.SelectedIndex = 2 Then
                 Try
@@ -543,6 +559,8 @@ Partial Public Class Frm_GozareshTajmi
                     If ShowMessage(1, "آيا مي خواهيد فرم فوق چاپ شود؟", "پيغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
                     report.PrintToPrinter(1, True, 1, 1000)
                 End If
+                report.Close()
+                report.Dispose()
             End If
 
         End If

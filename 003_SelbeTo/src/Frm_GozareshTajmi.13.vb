@@ -264,6 +264,8 @@ Partial Public Class Frm_GozareshTajmi
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = RPT
         Form_gozaresh.ShowDialog()
+        RPT.Close()
+        RPT.Dispose()
     End Sub
     ''' <summary>
     ''' This is the same as print3_2 apart from the report class, so parameter changes must be made
@@ -299,6 +301,8 @@ Partial Public Class Frm_GozareshTajmi
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = RPT
         Form_gozaresh.ShowDialog()
+        RPT.Close()
+        RPT.Dispose()
     End Sub
 
 

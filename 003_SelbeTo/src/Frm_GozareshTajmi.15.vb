@@ -233,5 +233,7 @@ Partial Public Class Frm_GozareshTajmi
         rp.SetParameterValue("sal", "سال " & set_data.id_salmali)
         Form_gozaresh.CrystalReportViewer1.ReportSource = rp
         Form_gozaresh.ShowDialog()
+        rp.Close()
+        rp.Dispose()
     End Sub
 End Class

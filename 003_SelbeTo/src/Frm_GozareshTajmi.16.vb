@@ -136,6 +136,8 @@ Partial Public Class Frm_GozareshTajmi
         rpt.SetParameterValue("sal", "سال " & id_salmali)
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         Form_gozaresh.ShowDialog()
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
     ''' <summary>

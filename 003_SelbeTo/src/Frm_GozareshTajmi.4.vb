@@ -249,6 +249,8 @@ Partial Public Class Frm_GozareshTajmi
         frm.SetParameterValue("sal", "سال " & id_salmali)
         Form_gozaresh.CrystalReportViewer1.ReportSource = frm
         Form_gozaresh.ShowDialog()
+        frm.Close()
+        frm.Dispose()
 
     End Sub
 End Class

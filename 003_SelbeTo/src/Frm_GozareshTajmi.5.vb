@@ -100,6 +100,8 @@ Partial Public Class Frm_GozareshTajmi
         Form_gozaresh.CrystalReportViewer1.ReportSource = crp
         ' The dialog blocks until the viewer is closed.
         Form_gozaresh.ShowDialog()
+        crp.Close()
+        crp.Dispose()
 
 
     End Sub
