@@ -220,10 +220,15 @@ Public Class JobsTests
     Public Sub StartCarriesTheCommonChartForwardAndRefreshesTheCouncils()
         Jobs.Councils(1402)
         Jobs.Account(Jobs.Common, 1396, 6, 1, 1, 1, 1, "عوارض")
-        Jobs.MainWindow()
+        Dim fr = Jobs.MainWindow()
         ' The consolidated database of the main program's company.
         Assert.Equal({"CalriRoRAD", "FensaroCompany"}, {set_data.con.Database, set_data.DatabaseName})
         Dim years = Jobs.Query(Jobs.Db("CalriRoRAD"), "select salmali from Coding where CodeA = '91' and CodeDy = '00' order by salmali")
+        Assert.Equal({1396, 1397, 1398, 1399}, years.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+        ' Closed and started again, the start carries no account twice.
+        Jobs.Run(Sub() fr.Close())
+        Jobs.MainWindow()
+        years = Jobs.Query(Jobs.Db("CalriRoRAD"), "select salmali from Coding where CodeA = '91' and CodeDy = '00' order by salmali")
         Assert.Equal({1396, 1397, 1398, 1399}, years.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
         ' The councils of the main program's company.
         Dim dy = Jobs.Query(Jobs.Db("CalriRoRADSys"), "select name_dy from dehyari where code_a = '91' order by code_dy")
