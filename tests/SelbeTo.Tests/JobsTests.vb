@@ -282,6 +282,7 @@ Public Class JobsTests
             Jobs.Exec(target, "insert into dehyari (code_a, code_sh, code_b, code_da, code_dy, name_dy, Sabt) values ('03', '02', '02', '0001', 't-03dy', N'دهیاری بی حساب', 1)")
         Next
         Jobs.Exec(rad, "insert into Coding (CodeA, CodeSh, CodeB, CodeDa, CodeDy, salmali, codeg, codek, CodeM, codet1, codet2, CodeH, name, Sath, Sabt) values ('03', '02', '02', '0001', '012032267', 1402, 1, 12, 0, 0, 0, '112', N'بانک', 2, 0)")
+        Jobs.Exec(rad, "insert into Ersal (code_a, code_sh, code_b, code_da, code_dy, DateErsal) values ('03', '02', '02', '0001', '012032267', '1402/05/01')")
         Jobs.Exec(Jobs.Db("Fensaro_Sys"), "update UserD set code_a = '03' where id = @p0", Jobs.User)
         Try
             ' The council chosen with the scope pickers.
@@ -308,6 +309,8 @@ Public Class JobsTests
             done.Invoke(New MethodInvoker(AddressOf done.Close))
             Dim r = copied.Rows.Cast(Of DataRow)().Single()
             Assert.Equal({"03", "1402", "1", "12", "بانک"}, r.ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            ' The template's sending is carried too.
+            Assert.Equal({"1402/05/01"}, Jobs.Query(rad, "select DateErsal from Ersal where code_dy = 't-03dy'").Rows.Cast(Of DataRow)().Select(Function(x) x(0).ToString()).ToArray())
         Finally
             Jobs.Exec(rad, "delete from Coding where CodeDy in ('t-03dy', '012032267')")
         End Try
