@@ -128,6 +128,7 @@ Friend Module Jobs
             Exec(Db("FensaroCompany"), "delete from " & t & " where code_a in ('91', '03')")
         Next
         Exec(Db("Fensaro_Sys"), "delete from UserD where id = @p0", User)
+        Exec(Db("Fensaro_Sys"), "delete from vorod_tajmi where code = @p0", User)
     End Sub
 
     ''' <summary>A default instance of the program's forms (My.Forms), the one its code calls by the class name.</summary>

@@ -220,7 +220,10 @@ Public Class JobsTests
     Public Sub StartCarriesTheCommonChartForwardAndRefreshesTheCouncils()
         Jobs.Councils(1402)
         Jobs.Account(Jobs.Common, 1396, 6, 1, 1, 1, 1, "عوارض")
+        ' The user's rights keep the consolidated reports from the user.
+        Jobs.Exec(Jobs.Db("Fensaro_Sys"), "insert into vorod_tajmi (code, a1, a2, a3) values (@p0, 0, 1, 1)", Jobs.User)
         Dim fr = Jobs.MainWindow()
+        Assert.False(Jobs.Field(Of ToolStripMenuItem)(fr, "گزارشاتتجمیعیToolStripMenuItem").Enabled)
         ' The consolidated database of the main program's company.
         Assert.Equal({"CalriRoRAD", "FensaroCompany"}, {set_data.con.Database, set_data.DatabaseName})
         Dim years = Jobs.Query(Jobs.Db("CalriRoRAD"), "select salmali from Coding where CodeA = '91' and CodeDy = '00' order by salmali")
