@@ -137,12 +137,14 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             ' Close(False) closes without saving again, because SaveAs has already written the
             ' file.
             _Excel.ActiveWorkbook.Close(False)
+            _Excel.Quit()
             _Excel = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             ' If the dialog is cancelled, the workbook is discarded unsaved.
             _Excel.ActiveWorkbook.Close(False)
+            _Excel.Quit()
             _Excel = Nothing
         End If
         ' The original culture is restored only after Excel work has finished on both paths.
@@ -225,11 +227,13 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
                 .SaveAs(FolderBrowserDialog1.SelectedPath & "\" & name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal_mali_last.ToString & ".xlsx")
             End With
             _Excel.ActiveWorkbook.Close(False)
+            _Excel.Quit()
             _Excel = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             _Excel.ActiveWorkbook.Close(False)
+            _Excel.Quit()
             _Excel = Nothing
 
         End If

@@ -116,6 +116,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
 
                 ' The workbook is already saved, so it is closed without a second save prompt.
                 appl.ActiveWorkbook.Close(False)
+                appl.Quit()
                 appl = Nothing
                 ' Lets the runtime release the COM references dropped above.
                 GC.Collect()
@@ -127,9 +128,11 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Else
                 ' On cancel, the filled workbook is discarded unsaved.
                 appl.ActiveWorkbook.Close(False)
+                appl.Quit()
                 appl = Nothing
 
             End If
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
 
         End If
     End Sub
@@ -226,15 +229,18 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 appl.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & "\" & name_shercat.Replace("دهیاری ", "") & " - " & "بودجه مصوب درآمد " + NoeShahr & " سال " + mn_form.ToString + ".xlsx")
 
                 appl.ActiveWorkbook.Close(False)
+                appl.Quit()
                 appl = Nothing
                 GC.Collect()
                 Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
 
             Else
                 appl.ActiveWorkbook.Close(False)
+                appl.Quit()
                 appl = Nothing
 
             End If
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
 
         End If
     End Sub

@@ -182,6 +182,7 @@ Partial Public Class Frm_ExportToexcelBodje1
 
                     ' Closes without prompting, whether or not SaveAs succeeded.
                     ExcelApplication1.ActiveWorkbook.Close(False)
+                    ExcelApplication1.Quit()
                     ExcelApplication1 = Nothing
                     ' Forces a collection so the runtime wrapper around the Excel object is
                     ' released.

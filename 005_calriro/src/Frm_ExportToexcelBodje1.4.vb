@@ -146,9 +146,11 @@ Partial Public Class Frm_ExportToexcelBodje1
 
                         ' Closes without prompting, whether or not SaveAs succeeded.
                         Excel.ActiveWorkbook.Close(False)
+                        Excel.Quit()
                         Excel = Nothing
                         ' Forces a collection so the dropped interop references are released.
                         GC.Collect()
+                        System.Threading.Thread.CurrentThread.CurrentCulture = culture
                     End If
                 Next
                 ' Puts back the municipality and fiscal-year context that was active before the

@@ -290,6 +290,7 @@ ee:
                         ' False discards without prompting. The workbook was already written by
                         ' SaveAs, or the save failed.
                         myExcel.ActiveWorkbook.Close(False)
+                        myExcel.Quit()
                         myExcel = Nothing
                         ' The collection lets the runtime release the COM wrappers now that the
                         ' reference is dropped.

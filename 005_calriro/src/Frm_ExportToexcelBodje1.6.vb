@@ -186,14 +186,17 @@ Partial Public Class Frm_ExportToexcelBodje1
                 x_App.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
             Catch ex As Exception
             End Try
+            x_App.Quit()
             x_App = Nothing
             ' The collection releases the COM wrappers that still point to Excel.
             GC.Collect()
         Else
             ' On cancel, the unsaved workbook is discarded.
             x_App.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
+            x_App.Quit()
             x_App = Nothing
         End If
+        Threading.Thread.CurrentThread.CurrentCulture = oldCI
 
     End Sub
 

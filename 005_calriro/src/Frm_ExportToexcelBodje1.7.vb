@@ -101,12 +101,15 @@ Partial Public Class Frm_ExportToexcelBodje1
             ' Close(False) discards the workbook without a prompt, whether or not the save
             ' succeeded.
             objExcel.ActiveWorkbook.Close(False)
+            objExcel.Quit()
             objExcel = Nothing
             GC.Collect()
         Else
             objExcel.ActiveWorkbook.Close(False)
+            objExcel.Quit()
             objExcel = Nothing
         End If
+        System.Threading.Thread.CurrentThread.CurrentCulture = a
 
     End Sub
 End Class

@@ -214,11 +214,13 @@ h2:
                         End Try
                         ' Runs even after a failed save, so the workbook is closed without saving.
                         app.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
+                        app.Quit()
                         app = Nothing
 
                         ' Forces a collection so the released Excel COM references can be
                         ' finalized.
                         GC.Collect()
+                        Thread.CurrentThread.CurrentCulture = currentCulture
 jump:
 
                 Next
