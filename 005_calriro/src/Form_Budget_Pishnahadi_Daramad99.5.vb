@@ -156,15 +156,15 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
 
         End Try
 
-        ' Fill errors are swallowed, so an unreadable file or a missing Sheet1 leaves DT empty and
-        ' the second named sheet is tried. If that also fails, nothing is imported but the grid is
-        ' still refreshed.
+        ' An unreadable file or a missing Sheet1 leaves DT empty and the second named sheet is
+        ' tried. If that also fails, its error is shown, nothing is imported and the grid is still
+        ' refreshed.
         If DT.Rows.Count < 1 Then
             oleDa = New OleDb.OleDbDataAdapter("Select * From [مصوب درآمد$]", stConn)
             Try
                 oleDa.Fill(DT)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
 
@@ -258,13 +258,14 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                     End If
 
                     command.CommandType = 1
-                    ' An exception here leaves the outer Try and skips every remaining sheet row.
-                    ' Rows already written stay, and dg_show and set_jammablag still run.
+                    ' An exception here leaves the outer Try, which shows it, and skips every
+                    ' remaining sheet row. Rows already written stay, and dg_show and set_jammablag
+                    ' still run.
                     command.ExecuteNonQuery()
                 End If
             Next
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         dg_show()
