@@ -132,6 +132,10 @@ Public Class VillageBudgetTests
                         Assert.Equal(chart.code_hasab(r(0), r(1), r(2), r(3), r(7)), Trim(r(6) & ""))
                     Next
                 End Using
+                ' Registered, the approved expense window opens locked: Save is off.
+                Dim saving As Boolean = True
+                seen.AddRange(ClickThrough(w.Item("jariMosavab"), Sub(f) saving = CType(Member(f, "SaveToolStripButton"), ToolStripItem).Enabled))
+                Assert.False(saving, String.Join(" / ", seen))
                 Clear(y)
             End Using
         Finally
