@@ -163,6 +163,27 @@ Public Class JobsTests
     End Sub
 
     <Fact>
+    Public Sub BudgetSummaryBefore1402PutsTheDevelopmentTotalRightAfterItsHeads()
+        Jobs.Councils(1401)
+        ' Four approved revenue heads of A, and one development head in the common chart.
+        For m As Integer = 1 To 4
+            Jobs.RevenueBudget(Jobs.A, 1401, 6, 1, m, 1, 1, 1000, 1000, 60)
+        Next
+        Jobs.Account(Jobs.Common, 1401, 7, 3, 1, 0, 0, "عمرانی آزمون")
+        Dim f = Jobs.ReportsWindow(0)
+        Jobs.ChooseScope(f)
+        ' Form 8, the summary, of the approved budget.
+        Jobs.Field(Of ComboBox)(f, "c2").SelectedIndex = 7
+        Jobs.Field(Of ComboBox)(f, "c1").SelectedIndex = 1
+        Dim s = Jobs.Run(Sub() Jobs.Press(f, "ToolStripButton9"))
+        Assert.True(s.Report IsNot Nothing, String.Join("|", s.Messages))
+        Assert.IsType(Of bodje_p_8)(s.Report)
+        ' The credits side: three current rows and the development heading, then the head and its total.
+        Dim credits = s.Tables.Single(Function(t) t.TableName = "tafrig").Rows.Cast(Of DataRow)().Skip(4).Select(Function(r) r("name_h").ToString()).ToArray()
+        Assert.Equal({"عمرانی آزمون", "جمع كل اعتبارات عمراني روستا", ""}, credits)
+    End Sub
+
+    <Fact>
     Public Sub OneCouncilsVouchersListEachVoucherWithItsTotals()
         Jobs.Councils(1402)
         Jobs.Voucher(Jobs.A, 1402, 1, "1402/02/10", 1, 12, 3, 0, 0, 500, 0)
