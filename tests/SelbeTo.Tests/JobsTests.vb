@@ -110,6 +110,32 @@ Public Class JobsTests
     End Sub
 
     <Fact>
+    Public Sub TrialBalanceAccountPickerOffersDevelopmentHeadsAtTheDeepestLevel()
+        Jobs.Councils(1402)
+        ' A development project (7/3/1/1) in A and B's charts, with its parents.
+        For Each c As String() In {Jobs.A, Jobs.B}
+            Jobs.Account(c, 1402, 7, 3, 0, 0, 0, "تملک آزمون")
+            Jobs.Account(c, 1402, 7, 3, 1, 0, 0, "عمرانی آزمون")
+            Jobs.Account(c, 1402, 7, 3, 1, 1, 0, "پروژه آزمون")
+        Next
+        Dim f = Jobs.ReportsWindow(2)
+        Jobs.ChooseScope(f)
+        Dim listed As New List(Of String)
+        Jobs.Run(Sub() Jobs.Field(Of Button)(f, "ButtonX7").PerformClick(),
+                 Sub(w)
+                     If Not TypeOf w Is Frm_EntakhabHesab Then Return
+                     Application.DoEvents()
+                     ' The deepest level.
+                     Jobs.Field(Of ComboBox)(w, "ComboBox8").SelectedIndex = 3
+                     Dim grid As Object = Jobs.Field(Of Object)(w, "GridEX1")
+                     For i As Integer = 0 To grid.RowCount - 1
+                         listed.Add(grid.GetRow(i).Cells(1).Value.ToString().Trim())
+                     Next
+                 End Sub)
+        Assert.Contains("پروژه آزمون", listed)
+    End Sub
+
+    <Fact>
     Public Sub BudgetSettlementSplitsRealisedRevenueBySharesAndLeavesTheBalance()
         Jobs.Councils(1402)
         ' Revenue 500,000 rials at 60% to current spending in A, 300,000 at 40% in B, 900,000 in C;
