@@ -63,6 +63,7 @@ Partial Public Class Form_Budget_ManabeMasaref
 
                 If ((Not DastrasiKarbaranJadid) And (set_data.dtab.Rows(0)("budje_ms_s") = False) And (Val(set_data.code) <> 110)) Then
                     Me.Close()
+                    Exit Sub
                 End If
 
 
@@ -86,6 +87,7 @@ Partial Public Class Form_Budget_ManabeMasaref
 
                 If ((Not DastrasiKarbaranJadid) And (set_data.dtab.Rows(0)("budje_mt_p_s") = False) And (Val(set_data.code) <> 110)) Then
                     Me.Close()
+                    Exit Sub
                 End If
 
             End If
@@ -110,6 +112,7 @@ Partial Public Class Form_Budget_ManabeMasaref
 
                 If ((Not DastrasiKarbaranJadid) And (set_data.dtab.Rows(0)("budje_mt_s") = False) And (Val(set_data.code) <> 110)) Then
                     Me.Close()
+                    Exit Sub
                 End If
 
             End If
