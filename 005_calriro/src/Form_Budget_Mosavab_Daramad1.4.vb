@@ -311,12 +311,14 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             ' The file name is the company name with that prefix removed, plus NoeShahr and sal.
             wbXl.SaveAs(IO.Path.Combine(FolderBrowserDialog1.SelectedPath, set_data.name_shercat.Replace("دهیاری ", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx"))
             appXL.ActiveWorkbook.Close(False)
+            appXL.Quit()
             appXL = Nothing
             GC.Collect()
             Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading)
         Else
 
             appXL.ActiveWorkbook.Close(False)
+            appXL.Quit()
             appXL = Nothing
         End If
         System.Threading.Thread.CurrentThread.CurrentCulture = A2
