@@ -375,7 +375,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
         FolderBrowserDialog1.SelectedPath = ""
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The file name is name_shercat with "دهیاری " removed, followed by NoeShahr and sal.
-            _excel.ActiveWorkbook.SaveAs(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, name_shercat.Replace("دهیاری ", "") + " - بودجه مصوب درآمد " + NoeShahr + " سال " & sal.ToString & ".xlsx"))
+            _excel.ActiveWorkbook.SaveAs(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, name_shercat.Replace("دهیاری ", "") + " - بودجه مصوب هزینه جاری " + NoeShahr + " سال " & sal.ToString & ".xlsx"))
             _excel.ActiveWorkbook.Close(False, Type.Missing, Type.Missing)
             _excel.Quit()
             _excel = Nothing
