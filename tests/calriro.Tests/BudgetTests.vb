@@ -109,4 +109,41 @@ Public Class BudgetTests
             set_narmafzar.NoeMali = kind
         End Try
     End Sub
+
+    ' The approved current expense, typed, saved on a date and sent to Excel ("مصوب هزینه های جاری",
+    ' its administrative function chosen), goes to a workbook in the chosen folder named for the
+    ' current expense, so it does not take the approved revenue's file.
+    <Fact>
+    Public Sub ApprovedCurrentExpenseGoesToItsOwnWorkbook()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "calriro-export-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            ClearBudget(y)
+            Account(y, "حقوق کارکنان", 8, 1, 1, 1, 1)
+            Dim seen = ClickThrough(w.Item("ثبتبوجهپیشنهادیToolStripMenuItem"), Sub(f) Press(f, "ButtonSabt"))
+            Dim picker As FolderBrowserDialog = Nothing
+            seen.AddRange(ClickThrough(w.Item("jariMosavab"),
+                Sub(f)
+                    Ctl(Of Control)(f, "ComboBoxEx1").Text = CType(Member(f, "ComboItem2"), Object).Text
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_g") = "8" AndAlso Bound(x, "code_t2") = "1").Cells(5)
+                    Typing(g, "1200000")
+                    TypeIn(f, "TextBoxX20", set_data.date_roze)
+                    Press(f, "SaveToolStripButton")
+                    picker = CType(Member(f, "FolderBrowserDialog1"), FolderBrowserDialog)
+                    Press(f, "PrintToolStripButton")
+                End Sub,
+                Sub(d)
+                    picker.SelectedPath = dir
+                    d.DialogResult = DialogResult.OK
+                End Sub))
+            Dim files = IO.Directory.GetFiles(dir)
+            Assert.True(files.Length = 1 AndAlso IO.Path.GetFileName(files(0)).Contains(" - بودجه مصوب هزینه جاری "), String.Join(", ", files) & " / " & String.Join(" / ", seen))
+            Dim sheet As Object = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(files(0)).Sheets(1)
+            Assert.Equal({"حقوق کارکنان", "1200000"}, {2, 6}.Select(Function(c) CStr(sheet.Cells(3, c).Text).Trim()).ToArray())
+            ClearBudget(y)
+        End Using
+        IO.Directory.Delete(dir, True)
+    End Sub
 End Class
