@@ -6,9 +6,12 @@ Partial Class Frm_main
         ' The warehouse database is the one the backups name FullBakup_mivirel.
         If DatabaseNameAnbar = "" Then DatabaseNameAnbar = "mivirel"
         Visible = False
-        ' mivirel's forms all read its sign-in's default instance (its connection con, the user's code).
-        Dim frm As mivirel.Form_voroda = mivirel.Form_voroda.Instance
-        frm.ShowDialog()
-        Visible = True
+        Try
+            ' mivirel's forms all read its sign-in's default instance (its connection con, the user's code).
+            Dim frm As mivirel.Form_voroda = mivirel.Form_voroda.Instance
+            frm.ShowDialog()
+        Finally
+            Visible = True
+        End Try
     End Sub
 End Class
