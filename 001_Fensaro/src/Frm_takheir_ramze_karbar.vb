@@ -50,7 +50,7 @@ Public Class Frm_takheir_ramze_karbar
             e.Handled = True
         End If
 
-        If (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter) And TextBox2.Text <> "" Then
+        If (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter) And TextBox4.Text <> "" Then
             e.Handled = True
             Me.ActiveControl = BindingNavigator1
             SaveToolStripButton.Select()
