@@ -243,6 +243,10 @@ Public Class JobsTests
                 SetText(f, "TextBox2", "کاربر مالی")
                 SetText(f, "TextBox3", "1")
                 Through(Of Frm_tarif_karbar_mali)(Field(f, "ButtonX1"), Sub(r)
+                                                                         ' The cheque book report ticked, then unticked again.
+                                                                         PickGroup(r, "گزارش دسته چکها")
+                                                                         Tick(Field(r, "CheckBox1"))
+                                                                         Tick(Field(r, "CheckBox1"))
                                                                          PickGroup(r, "اطلاعات پایه")
                                                                          Tick(Field(r, "CheckBox1"))
                                                                          ticked = CType(Field(r, "CheckBox1"), CheckBox).Checked
@@ -250,11 +254,12 @@ Public Class JobsTests
                 Press(Field(f, "ToolStripButton18"))
             End Sub)
             Assert.True(ticked)
-            Dim row As DataTable = Sql(set_data.con_Sys, "select name, a3, a9 from Vorod_mali where code=@p0", 906)
+            Dim row As DataTable = Sql(set_data.con_Sys, "select name, a3, a9, a38 from Vorod_mali where code=@p0", 906)
             Assert.True(row.Rows.Count = 1, String.Join(" / ", shown))
             Assert.Equal("کاربر مالی", row.Rows(0)("name").ToString.Trim)
             Assert.True(CBool(row.Rows(0)("a3")))
             Assert.False(CBool(row.Rows(0)("a9")))
+            Assert.False(CBool(row.Rows(0)("a38")))
         Finally
             Sql(set_data.con_Sys, "delete from Vorod_mali where code=@p0", 906)
             Sql(set_data.con_Sys, "delete from User_Sys where code=@p0", 906)
