@@ -281,21 +281,20 @@ Partial Public Class Form_salmali
                     cmdy.Parameters.AddWithValue("@code_1", Trim(dt_moshakhasat_chek.Rows(i).Item("code_1").ToString))
                     cmdy.Parameters.AddWithValue("@code_2", Trim(dt_moshakhasat_chek.Rows(i).Item("code_2").ToString))
                     cmdy.Parameters.AddWithValue("@nomode", Trim(dt_moshakhasat_chek.Rows(i).Item("nomode").ToString))
-                    ' CDbl throws on an empty or non-numeric value, and DBNull.ToString gives "".
-                    ' The throw happens before the per-row Try, so it ends the whole method, not
-                    ' just this row.
-                    cmdy.Parameters.AddWithValue("@v_ch", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_ch").ToString))
-                    cmdy.Parameters.AddWithValue("@h_ch", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_ch").ToString))
-                    cmdy.Parameters.AddWithValue("@v_mab_a", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_mab_a").ToString))
-                    cmdy.Parameters.AddWithValue("@h_mab_a", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_mab_a").ToString))
-                    cmdy.Parameters.AddWithValue("@v_mab_h", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_mab_h").ToString))
-                    cmdy.Parameters.AddWithValue("@h_mab_h", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_mab_h").ToString))
-                    cmdy.Parameters.AddWithValue("@v_date_a", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_date_a").ToString))
-                    cmdy.Parameters.AddWithValue("@h_date_a", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_date_a").ToString))
-                    cmdy.Parameters.AddWithValue("@v_date_h", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_date_h").ToString))
-                    cmdy.Parameters.AddWithValue("@h_date_h", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_date_h").ToString))
-                    cmdy.Parameters.AddWithValue("@v_vagh", CDbl(dt_moshakhasat_chek.Rows(i).Item("v_vagh").ToString))
-                    cmdy.Parameters.AddWithValue("@h_vagh", CDbl(dt_moshakhasat_chek.Rows(i).Item("h_vagh").ToString))
+                    ' An empty field (DBNull.ToString gives "") is passed as DBNull. A non-numeric
+                    ' value still makes CDbl throw before the per-row Try, ending the whole method.
+                    cmdy.Parameters.AddWithValue("@v_ch", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_ch"), False))
+                    cmdy.Parameters.AddWithValue("@h_ch", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_ch"), False))
+                    cmdy.Parameters.AddWithValue("@v_mab_a", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_mab_a"), False))
+                    cmdy.Parameters.AddWithValue("@h_mab_a", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_mab_a"), False))
+                    cmdy.Parameters.AddWithValue("@v_mab_h", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_mab_h"), False))
+                    cmdy.Parameters.AddWithValue("@h_mab_h", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_mab_h"), False))
+                    cmdy.Parameters.AddWithValue("@v_date_a", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_date_a"), False))
+                    cmdy.Parameters.AddWithValue("@h_date_a", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_date_a"), False))
+                    cmdy.Parameters.AddWithValue("@v_date_h", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_date_h"), False))
+                    cmdy.Parameters.AddWithValue("@h_date_h", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_date_h"), False))
+                    cmdy.Parameters.AddWithValue("@v_vagh", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("v_vagh"), False))
+                    cmdy.Parameters.AddWithValue("@h_vagh", NumOrNull(dt_moshakhasat_chek.Rows(i).Item("h_vagh"), False))
                     cmdy.Parameters.AddWithValue("@code_g", Trim(dt_moshakhasat_chek.Rows(i).Item("code_g").ToString))
                     cmdy.Parameters.AddWithValue("@code_k", Trim(dt_moshakhasat_chek.Rows(i).Item("code_k").ToString))
                     cmdy.Parameters.AddWithValue("@code_m", Trim(dt_moshakhasat_chek.Rows(i).Item("code_m").ToString))
@@ -544,6 +543,7 @@ Partial Public Class Form_salmali
                     Next
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
             '================================================================================================
             '================================================================================================
@@ -618,6 +618,9 @@ Partial Public Class Form_salmali
             '================================================================================================
         End If
         '============================================================================================= 
+        If dtab.Rows.Count = 0 Then
+            Exit Sub
+        End If
         Dim dt_dasta_chek As DataTable = objDbfunctions.FunQry("SELECT salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,sh_sh,sh_pa,tadad, code_t2 from test_moror_dastachek      where  salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         ' The chequebook rows are read from test_moror_dastachek through an explicit column list.
         ' Item(1) to Item(11) follow that list, not the table layout: code_g is Item(1) and tadad
@@ -636,10 +639,10 @@ Partial Public Class Form_salmali
                 cmd2.Parameters.AddWithValue("@name_h", Trim(dt_dasta_chek.Rows(i).Item(6).ToString))
                 cmd2.Parameters.AddWithValue("@code_dasta", Val(dt_dasta_chek.Rows(i).Item(7).ToString))
                 cmd2.Parameters.AddWithValue("@name_dasta", Trim(dt_dasta_chek.Rows(i).Item(8).ToString))
-                ' CDec throws on an empty or non-numeric value. That happens before the per-row
-                ' Try, so it ends the method.
-                cmd2.Parameters.AddWithValue("@sh_sh", CDec(dt_dasta_chek.Rows(i).Item(9).ToString))
-                cmd2.Parameters.AddWithValue("@sh_pa", CDec(dt_dasta_chek.Rows(i).Item(10).ToString))
+                ' An empty value is passed as DBNull. CDec throws on a non-numeric value. That
+                ' happens before the per-row Try, so it ends the method.
+                cmd2.Parameters.AddWithValue("@sh_sh", NumOrNull(dt_dasta_chek.Rows(i).Item(9), True))
+                cmd2.Parameters.AddWithValue("@sh_pa", NumOrNull(dt_dasta_chek.Rows(i).Item(10), True))
                 cmd2.Parameters.AddWithValue("@tadad", Val(dt_dasta_chek.Rows(i).Item(11).ToString))
 
                 cmd2.Parameters.AddWithValue("@code_a", code_a)
@@ -807,6 +810,7 @@ Partial Public Class Form_salmali
                 Next
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -845,10 +849,19 @@ Partial Public Class Form_salmali
                     Try
                         cmdreq.ExecuteNonQuery()
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 Next
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
+
+    Private Function NumOrNull(ByVal v As Object, ByVal asDecimal As Boolean) As Object
+        Dim s As String = Trim(v.ToString)
+        If s = "" Then Return DBNull.Value
+        If asDecimal Then Return CDec(s)
+        Return CDbl(s)
+    End Function
 End Class
