@@ -623,6 +623,9 @@ Partial Public Class Form_salmali
             End Try
 
         End If
+        If dtab.Rows.Count = 0 Then
+            Exit Sub
+        End If
         ''''''''''''''''''''''''''dasta_chek''''''''''''''''''''''''''''''''''''''''
         Dim dtabdastachek As DataTable = CType(objDbfunctions.FunQry("SELECT salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,sh_sh,sh_pa,tadad, code_t2 from test_moror_dastachek      where  salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable), DataTable)
         ' The source is test_moror_dastachek with an explicit column list, so positions follow
@@ -642,11 +645,11 @@ Partial Public Class Form_salmali
                 cmddastachek.Parameters.AddWithValue("@name_h", Trim(dtabdastachek.Rows(i).Item(6).ToString))
                 cmddastachek.Parameters.AddWithValue("@code_dasta", Val(dtabdastachek.Rows(i).Item(7).ToString))
                 cmddastachek.Parameters.AddWithValue("@name_dasta", Trim(dtabdastachek.Rows(i).Item(8).ToString))
-                ' CDec throws on empty or non-numeric text, where Val would give 0. These lines
-                ' sit outside the Try, so a null sh_sh or sh_pa ends the method at this point and
-                ' nothing after it is copied.
-                cmddastachek.Parameters.AddWithValue("@sh_sh", CDec(dtabdastachek.Rows(i).Item(9).ToString))
-                cmddastachek.Parameters.AddWithValue("@sh_pa", CDec(dtabdastachek.Rows(i).Item(10).ToString))
+                ' A null or empty sh_sh or sh_pa is sent as NULL; any other value goes through
+                ' CDec, which throws on non-numeric text, where Val would give 0. These lines
+                ' sit outside the Try.
+                cmddastachek.Parameters.AddWithValue("@sh_sh", If(Trim(dtabdastachek.Rows(i).Item(9).ToString) = "", CObj(DBNull.Value), CObj(CDec(dtabdastachek.Rows(i).Item(9).ToString))))
+                cmddastachek.Parameters.AddWithValue("@sh_pa", If(Trim(dtabdastachek.Rows(i).Item(10).ToString) = "", CObj(DBNull.Value), CObj(CDec(dtabdastachek.Rows(i).Item(10).ToString))))
                 cmddastachek.Parameters.AddWithValue("@tadad", Val(dtabdastachek.Rows(i).Item(11).ToString))
                 cmddastachek.Parameters.AddWithValue("@code_a", code_a)
                 cmddastachek.Parameters.AddWithValue("@code_sh", code_sh)
