@@ -240,6 +240,7 @@ Partial Public Class Form_salmali
         Dim adV0 As New OleDbDataAdapter("Select * From [V0$]", coonection)
         DTT.Rows.Clear()
         adV0.Fill(DTT)
+        Dim v0Rows As Integer = DTT.Rows.Count
         If DTT.Rows.Count > 0 Then
             For i = 0 To DTT.Rows.Count - 1
                 Dim cmd = New System.Data.SqlClient.SqlCommand
@@ -274,7 +275,7 @@ Partial Public Class Form_salmali
             Dim adV0Again As New OleDbDataAdapter("Select * From [V0$]", coonection)
             DTT.Rows.Clear()
             adV0Again.Fill(DTT)
-            If DTT.Rows.Count > 0 Then
+            If DTT.Rows.Count > 0 And v0Rows = 0 Then
                 For i = 0 To DTT.Rows.Count - 1
                     Dim cmd = New System.Data.SqlClient.SqlCommand
                     cmd.Connection = ClsFunction.setcon
@@ -696,12 +697,12 @@ Partial Public Class Form_salmali
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=6,code_m2=1,code_boje='40601',name_m=N'خرید ناوگان قطار شهری'  where code_groh=8	and code_m=14		and code_m1=5	and code_m2=3"
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=6,code_m2=2,code_boje='40602',name_m=N'احداث خطوط قطار شهری '  where code_groh=8	and code_m=14		and code_m1=5	and code_m2=2"
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=6,code_m2=3,code_boje='40603',name_m=N'احداث ایستگاه های قطار شهری'  where code_groh=8	and code_m=14		and code_m1=5	and code_m2=1"
-                    str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=6,code_m2=22,code_boje='40621',name_m=N'خدمت ...................................'  where code_groh=8	and code_m=14		and code_m1=3	and code_m2=21"
+                    str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=6,code_m2=22,code_boje='40622',name_m=N'خدمت ...................................'  where code_groh=8	and code_m=14		and code_m1=3	and code_m2=21"
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=7,code_m2=1,code_boje='40701',name_m=N'طرح'  where code_groh=8	and code_m=14		and code_m1=4	and code_m2=1"
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=8,code_m2=2,code_boje='40802',name_m=N'احداث مراکز معاینه فنی خودروها و موتورسیكلت'  where code_groh=8	and code_m=14		and code_m1=7	and code_m2=2"
                     str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=8,code_m2=3,code_boje='40803',name_m=N'نصب تابلوهای راهنمایی و رانندگی، شناسایی و تعیین مسیر'  where code_groh=8	and code_m=14		and code_m1=7	and code_m2=4"
                     str = str & "   update  zirgroh_vabaste set  code_m=5,code_m1=2,code_m2=1,code_boje='50201',name_m=N'طرح  ...................................'  where code_groh=8	and code_m=14		and code_m1=6	and code_m2=21"
-                    str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=8,code_m2=7,code_boje='80407',name_m=N'توسعه ایستگاه‌های سنجش آلودگی هوا'  where code_groh=8	and code_m=14		and code_m1=7	and code_m2=3"
+                    str = str & "   update  zirgroh_vabaste set  code_m=4,code_m1=8,code_m2=7,code_boje='40807',name_m=N'توسعه ایستگاه‌های سنجش آلودگی هوا'  where code_groh=8	and code_m=14		and code_m1=7	and code_m2=3"
 
                     objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
 
@@ -746,40 +747,40 @@ Partial Public Class Form_salmali
 
                     objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
                     str = ""
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=3,code_m1=3,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=7		and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=1 where code_gv=8	and code_zv=4		and code_m1=8		and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=8		and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=8		and code_m2=3"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=21  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=22  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=22"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=1  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=3"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=4  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=4"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=5  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=5"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=6  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=6"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=7  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=7"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=8  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=8"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=9  where code_gv=8	and code_zv=4		and code_m1=1		and code_m2=9"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=21  where code_gv=8	and code_zv=4		and code_m1=2		and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=1  where code_gv=8	and code_zv=4		and code_m1=2		and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=2		and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=2		and code_m2=3"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=4  where code_gv=8	and code_zv=4		and code_m1=2	and code_m2=4"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=21  where code_gv=8	and code_zv=4		and code_m1=4	and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=1  where code_gv=8	and code_zv=4		and code_m1=4	and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=4	and code_m2=3"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=3	and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=21  where code_gv=8	and code_zv=4		and code_m1=5	and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=1  where code_gv=8	and code_zv=4		and code_m1=5	and code_m2=3"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=2  where code_gv=8	and code_zv=4		and code_m1=5	and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=5	and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=22 where code_gv=8	and code_zv=4		and code_m1=3	and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=7,code_m2=1 where code_gv=8	and code_zv=4		and code_m1=4	and code_m2=1"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=2 where code_gv=8	and code_zv=4		and code_m1=7	and code_m2=2"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=3  where code_gv=8	and code_zv=4		and code_m1=7	and code_m2=4"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=5,code_m1=2,code_m2=1  where code_gv=8	and code_zv=4		and code_m1=6	and code_m2=21"
-                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=7 where code_gv=8	and code_zv=4		and code_m1=7	and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=3,code_m1=3,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=7		and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=1 where code_gv=8	and code_zv=14		and code_m1=8		and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=8		and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=1,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=8		and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=21  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=22  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=22"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=1  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=4  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=4"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=5  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=5"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=6  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=6"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=7  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=7"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=8  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=8"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=2,code_m2=9  where code_gv=8	and code_zv=14		and code_m1=1		and code_m2=9"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=21  where code_gv=8	and code_zv=14		and code_m1=2		and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=1  where code_gv=8	and code_zv=14		and code_m1=2		and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=2		and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=2		and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=3,code_m2=4  where code_gv=8	and code_zv=14		and code_m1=2	and code_m2=4"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=21  where code_gv=8	and code_zv=14		and code_m1=4	and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=1  where code_gv=8	and code_zv=14		and code_m1=4	and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=4	and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=5,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=3	and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=21  where code_gv=8	and code_zv=14		and code_m1=5	and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=1  where code_gv=8	and code_zv=14		and code_m1=5	and code_m2=3"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=2  where code_gv=8	and code_zv=14		and code_m1=5	and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=5	and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=6,code_m2=22 where code_gv=8	and code_zv=14		and code_m1=3	and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=7,code_m2=1 where code_gv=8	and code_zv=14		and code_m1=4	and code_m2=1"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=2 where code_gv=8	and code_zv=14		and code_m1=7	and code_m2=2"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=3  where code_gv=8	and code_zv=14		and code_m1=7	and code_m2=4"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=5,code_m1=2,code_m2=1  where code_gv=8	and code_zv=14		and code_m1=6	and code_m2=21"
+                    str = str & "   update  budje_pishnahadi_hazinejariE set  code_zv=4,code_m1=8,code_m2=7 where code_gv=8	and code_zv=14		and code_m1=7	and code_m2=3"
 
                     objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
 
@@ -823,40 +824,40 @@ Partial Public Class Form_salmali
 
                     objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
                     str = ""
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=3,code_m1=3,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=7		and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=1 where code_groh=8	and code_zirgroh=4		and code_m1=8		and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=8		and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=8		and code_m2=3"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=21  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=22  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=22"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=1  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=3"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=4  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=4"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=5  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=5"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=6  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=6"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=7  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=7"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=8  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=8"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=9  where code_groh=8	and code_zirgroh=4		and code_m1=1		and code_m2=9"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=21  where code_groh=8	and code_zirgroh=4		and code_m1=2		and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=1  where code_groh=8	and code_zirgroh=4		and code_m1=2		and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=2		and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=2		and code_m2=3"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=4  where code_groh=8	and code_zirgroh=4		and code_m1=2	and code_m2=4"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=21  where code_groh=8	and code_zirgroh=4		and code_m1=4	and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=1  where code_groh=8	and code_zirgroh=4		and code_m1=4	and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=4	and code_m2=3"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=3	and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=21  where code_groh=8	and code_zirgroh=4		and code_m1=5	and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=1  where code_groh=8	and code_zirgroh=4		and code_m1=5	and code_m2=3"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=2  where code_groh=8	and code_zirgroh=4		and code_m1=5	and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=5	and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=22 where code_groh=8	and code_zirgroh=4		and code_m1=3	and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=7,code_m2=1 where code_groh=8	and code_zirgroh=4		and code_m1=4	and code_m2=1"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=2 where code_groh=8	and code_zirgroh=4		and code_m1=7	and code_m2=2"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=3  where code_groh=8	and code_zirgroh=4		and code_m1=7	and code_m2=4"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=5,code_m1=2,code_m2=1  where code_groh=8	and code_zirgroh=4		and code_m1=6	and code_m2=21"
-                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=7 where code_groh=8	and code_zirgroh=4		and code_m1=7	and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=3,code_m1=3,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=7		and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=1 where code_groh=8	and code_zirgroh=14		and code_m1=8		and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=8		and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=1,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=8		and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=21  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=22  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=22"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=1  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=4  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=4"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=5  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=5"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=6  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=6"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=7  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=7"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=8  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=8"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=2,code_m2=9  where code_groh=8	and code_zirgroh=14		and code_m1=1		and code_m2=9"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=21  where code_groh=8	and code_zirgroh=14		and code_m1=2		and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=1  where code_groh=8	and code_zirgroh=14		and code_m1=2		and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=2		and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=2		and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=3,code_m2=4  where code_groh=8	and code_zirgroh=14		and code_m1=2	and code_m2=4"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=21  where code_groh=8	and code_zirgroh=14		and code_m1=4	and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=1  where code_groh=8	and code_zirgroh=14		and code_m1=4	and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=4	and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=5,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=3	and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=21  where code_groh=8	and code_zirgroh=14		and code_m1=5	and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=1  where code_groh=8	and code_zirgroh=14		and code_m1=5	and code_m2=3"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=2  where code_groh=8	and code_zirgroh=14		and code_m1=5	and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=5	and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=6,code_m2=22 where code_groh=8	and code_zirgroh=14		and code_m1=3	and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=7,code_m2=1 where code_groh=8	and code_zirgroh=14		and code_m1=4	and code_m2=1"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=2 where code_groh=8	and code_zirgroh=14		and code_m1=7	and code_m2=2"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=3  where code_groh=8	and code_zirgroh=14		and code_m1=7	and code_m2=4"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=5,code_m1=2,code_m2=1  where code_groh=8	and code_zirgroh=14		and code_m1=6	and code_m2=21"
+                    str = str & "   update  ertabat_zirgroh_vabaste set  code_zirgroh=4,code_m1=8,code_m2=7 where code_groh=8	and code_zirgroh=14		and code_m1=7	and code_m2=3"
 
                     objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
 
@@ -882,7 +883,7 @@ Partial Public Class Form_salmali
 
                     objDbfunctions.FunQry("insert into zirgroh_vabaste(code_boje,salmali,code_m,code_m1,code_m2,code_m3,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy,code_groh,DateSabt)values(N'40322','" & Val(TextBoxX1.Text) & "',N'4',N'3',N'22',N'0',N'مدیریت امور اتوبوسرانی',N'',N'0',N'" & set_data.code_a & "',N'" & set_data.code_sh & "',N'" & set_data.code_b & "',N'" & set_data.code_da & "',N'" & set_data.code_dy & "',N'8',N'" & date_roze & "')", ClsFunction.DataType.DataTable)
 
-                    objDbfunctions.FunQry("insert into zirgroh_vabaste(code_boje,salmali,code_m,code_m1,code_m2,code_m3,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy,code_groh,DateSabt)values(N'40321','" & Val(TextBoxX1.Text) & "',N'4',N'3',N'23',N'0',N'خدمت ...................................',N'',N'0',N'" & set_data.code_a & "',N'" & set_data.code_sh & "',N'" & set_data.code_b & "',N'" & set_data.code_da & "',N'" & set_data.code_dy & "',N'8',N'" & date_roze & "')", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("insert into zirgroh_vabaste(code_boje,salmali,code_m,code_m1,code_m2,code_m3,name_m,sharh,gofl,code_a,code_sh,code_b,code_da,code_dy,code_groh,DateSabt)values(N'40323','" & Val(TextBoxX1.Text) & "',N'4',N'3',N'23',N'0',N'خدمت ...................................',N'',N'0',N'" & set_data.code_a & "',N'" & set_data.code_sh & "',N'" & set_data.code_b & "',N'" & set_data.code_da & "',N'" & set_data.code_dy & "',N'8',N'" & date_roze & "')", ClsFunction.DataType.DataTable)
 
                     ' Several of these rows share the name 'طرح'. They differ only in code_m1,
                     ' code_m2 and code_boje, so lookups must go by code, not by name.
@@ -935,7 +936,7 @@ Partial Public Class Form_salmali
                                 ' matched against the numbers in the Sha sheet, so a link that the
                                 ' remap renumbered matches only if that sheet uses the new
                                 ' numbering.
-                                objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & Val(TextBoxX1.Text) & "'  and   code_g='" & Val(DTTT11.Rows(i)("code_g").ToString) & "'  and  code_k='" & Val(DTTT11.Rows(i)("code_k").ToString) & "'  and  code_m='" & Val(DTTT11.Rows(i)("code_m").ToString) & "'  and  code_t='" & Val(DTTT11.Rows(i)("code_t").ToString) & "'  and  code_t2='" & Val(DTTT11.Rows(i)("code_t2").ToString) & "'  and  code_groh='" & Val(DTTT11.Rows(i)("gv").ToString) & "'  and code_zirgroh='" & Val(DTTT11.Rows(i)("zv").ToString) & "' and code_m1=0  and code_m1=0 ", ClsFunction.DataType.DataTable)
+                                objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & Val(TextBoxX1.Text) & "'  and   code_g='" & Val(DTTT11.Rows(i)("code_g").ToString) & "'  and  code_k='" & Val(DTTT11.Rows(i)("code_k").ToString) & "'  and  code_m='" & Val(DTTT11.Rows(i)("code_m").ToString) & "'  and  code_t='" & Val(DTTT11.Rows(i)("code_t").ToString) & "'  and  code_t2='" & Val(DTTT11.Rows(i)("code_t2").ToString) & "'  and  code_groh='" & Val(DTTT11.Rows(i)("gv").ToString) & "'  and code_zirgroh='" & Val(DTTT11.Rows(i)("zv").ToString) & "' and code_m1=0  and code_m2=0 ", ClsFunction.DataType.DataTable)
                             End If
                             If Val(DTTT11.Rows(i)("m1").ToString) > 0 Then
                                 objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & Val(TextBoxX1.Text) & "'  and   code_g='" & Val(DTTT11.Rows(i)("code_g").ToString) & "'  and  code_k='" & Val(DTTT11.Rows(i)("code_k").ToString) & "'  and  code_m='" & Val(DTTT11.Rows(i)("code_m").ToString) & "'  and  code_t='" & Val(DTTT11.Rows(i)("code_t").ToString) & "'  and  code_t2='" & Val(DTTT11.Rows(i)("code_t2").ToString) & "'  and  code_groh='" & Val(DTTT11.Rows(i)("gv").ToString) & "'  and code_zirgroh='" & Val(DTTT11.Rows(i)("zv").ToString) & "' and code_m1='" & Val(DTTT11.Rows(i)("m1").ToString) & "'  and code_m2=0 ", ClsFunction.DataType.DataTable)
