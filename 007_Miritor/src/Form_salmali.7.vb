@@ -240,7 +240,7 @@ Partial Public Class Form_salmali
 
             sqlCmd.Connection = ClsFunction.setcon
             ' This insert runs after the seeding, outside any transaction. If it fails, the groups
-            ' and links above remain and the failure is not reported.
+            ' and links above remain; the failure is shown and the save stops.
             sqlCmd.CommandText = "insert into sal_mali(code,name,shoro,payan,name_sal_gabl,code_a,code_sh,code_b,code_da,code_dy)values(@code,@name,@shoro,@payan,@name_sal_gabl,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
             sqlCmd.Parameters.AddWithValue("@code", Trim(TextBoxX1.Text))
             sqlCmd.Parameters.AddWithValue("@name", Trim(TextBoxX2.Text))
@@ -257,7 +257,8 @@ Partial Public Class Form_salmali
             Try
                 sqlCmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
 
             ' The chart of accounts is chosen by the first four characters of the start date, so
@@ -285,7 +286,7 @@ Partial Public Class Form_salmali
             End If
             ' Each year block picks its keys from NoeMali. The modes that receive the Sha key are
             ' not the same in every year, so edit only the block for the year concerned.
-            If set_narmafzar.NoeMali = 3 Or set_narmafzar.NoeMali = 1 Or set_narmafzar.NoeMali = 5 Or set_narmafzar.NoeMali = 5 Then
+            If set_narmafzar.NoeMali = 3 Or set_narmafzar.NoeMali = 1 Or set_narmafzar.NoeMali = 5 Or set_narmafzar.NoeMali = 2 Then
 
                 If Mid(TextBoxX3.Text, 1, 4) = "1396" Then
                     If set_narmafzar.NoeMali = 3 Then
@@ -453,7 +454,8 @@ Partial Public Class Form_salmali
                 Try
                     sqlCmdefter.ExecuteNonQuery()
                 Catch ex1 As Exception
-
+                    System.Windows.Forms.MessageBox.Show(ex1.Message)
+                    Exit Sub
                 End Try
             Else
                 With sqlCmdefter
@@ -468,7 +470,8 @@ Partial Public Class Form_salmali
                     sqlCmdefter.ExecuteNonQuery()
 
                 Catch ex As Exception
-
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
 
             End If
@@ -499,7 +502,7 @@ Partial Public Class Form_salmali
                 da.Fill(dt)
             End Using
         Catch ex As Exception
-
+            Throw
         End Try
         Return dt
     End Function
