@@ -275,7 +275,7 @@ Partial Public Class Form_tarif_hasab
                                     Try
                                         comm03.ExecuteNonQuery()
                                     Catch ex As Exception
-
+                                        ShowMessage(1, ex.Message, "خطا")
                                     End Try
                                 End If
 tekrari:
@@ -332,7 +332,7 @@ tekrari:
                         Dim comm1 As New SqlClient.SqlCommand
                         comm1.Connection = setcon()
                         If CheckBox1.Checked = True Then
-                            comm1.CommandText = "  update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t=@code_t   "
+                            comm1.CommandText = "  update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         Else
                             comm1.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
 
@@ -394,7 +394,7 @@ tekrari:
                             sabt_tanzimatfish()
 
                         Catch ex As Exception
-
+                            ShowMessage(1, ex.Message, "خطا")
                         End Try
 
                     End If
