@@ -375,7 +375,7 @@ Partial Public Class Form_tarif_hasab
                                     cmd2.ExecuteNonQuery()
 
                                 Catch ex3 As Exception
-
+                                    Pmsgbox.ShowMessage(1, ex3.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                 End Try
                             End If
                         End If
@@ -414,7 +414,7 @@ Partial Public Class Form_tarif_hasab
                             cmd6.ExecuteNonQuery()
                             sabt_tanzimatfish()
                         Catch ex As Exception
-
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
                     End If
 
