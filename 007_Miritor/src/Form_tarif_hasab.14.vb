@@ -361,7 +361,8 @@ Partial Public Class Form_tarif_hasab
 
 
                             Catch ex As Exception
-
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                Exit Sub
                             End Try
 
                             If code_g = 7 Or code_g = 8 Then
@@ -392,7 +393,7 @@ Partial Public Class Form_tarif_hasab
                                     cmd1.ExecuteNonQuery()
 
                                 Catch ex As Exception
-
+                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             End If
 
@@ -503,7 +504,7 @@ Partial Public Class Form_tarif_hasab
                                     cmd1.ExecuteNonQuery()
 
                                 Catch ex As Exception
-
+                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
 
                             End If
@@ -544,7 +545,7 @@ Partial Public Class Form_tarif_hasab
                                 sabt_tanzimatfish()
 
                             Catch ex As Exception
-
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                             End Try
                         End If
