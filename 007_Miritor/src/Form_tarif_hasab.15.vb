@@ -286,6 +286,11 @@ Partial Public Class Form_tarif_hasab
                                                                 ' A failed insert into one target is ignored, so the
                                                                 ' remaining years and villages are still processed.
                                                                 cmd1.ExecuteNonQuery()
+                                                                If Val(dtSalMali.Rows(k).Item(0).ToString) = set_data.id_salmali Then
+                                                                    cmd1.CommandText = "update tafsili_hasab2 set Sagf=@Sagf where salmali=@salmali and code_g=@code_g and code_k=@code_k and code_m=@code_m and code_t=@code_t and code_t2=@code_t2 and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+                                                                    cmd1.Parameters.AddWithValue("@Sagf", Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")))
+                                                                    cmd1.ExecuteNonQuery()
+                                                                End If
 
                                                             Catch ex As Exception
                                                             End Try
@@ -347,7 +352,7 @@ l2:
                                                 Dim cmdup As New SqlCommand
                                                 cmdup.Connection = ClsFunction.setcon()
                                                 If Me.CheckBox1.Checked = True Then
-                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where    code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2  "
+                                                    cmdup.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'and  code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2=@code_t2 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                                                 Else
                                                     ' Without copying, the update is limited to this
                                                     ' fiscal year and the current village.
@@ -443,11 +448,10 @@ l2:
                                         objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                                     Else
 
-                                        ' With copying on, the village keys are left out of the
-                                        ' filter. Any row in the current fiscal year with this
-                                        ' code_t2 under the same parent codes, in any village,
-                                        ' receives the ceiling.
-                                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
+                                        ' With copying on, the copies received the ceiling as they
+                                        ' were inserted, and the current village's row for the
+                                        ' current fiscal year receives it here.
+                                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                                     End If
                                     ' The grid is refreshed and the input fields are reset only
                                     ' after the user confirms and the writes finish.
