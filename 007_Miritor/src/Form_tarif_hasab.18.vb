@@ -65,6 +65,14 @@ Partial Public Class Form_tarif_hasab
             Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در مرور دسته چک استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBoxX1.Focus()
             Exit Sub
+        ElseIf dtab3.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " دارای مانده بودجه می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBoxX1.Focus()
+            Exit Sub
+        ElseIf dtab4.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در دسته چک استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBoxX1.Focus()
+            Exit Sub
         Else
             dtab5 = objDbfunctions.FunQry(sql_p, ClsFunction.DataType.DataTable)
             If dtab5.Rows.Count > 0 Then
