@@ -44,6 +44,7 @@ Try
 
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
 
                 End If
             End If
@@ -61,7 +62,7 @@ Try
                 qr25 = qr25 & "  union select '4' from p_taahodat_estekhdam_hesab where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2 =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr25 = qr25 & "  union select '5' from p_mazaya_estekhdam_hesab where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2 =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr25 = qr25 & "  union select '6' from p_kosorat_estekhdam_hesab where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2 =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
-                qr25 = qr25 & "  union select '7' from p_shobe where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2hp =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
+                qr25 = qr25 & "  union select '7' from p_shobe where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2 =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr25 = qr25 & "  union select '8' from p_ep_hasab where code_khp='" & code_k & "'and code_ghp='" & code_g & "' and code_mhp='" & code_m & "' and code_thp='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2hp =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr25 = qr25 & "  union select '9' from p_ep_hasab where code_kalalhasabh='" & code_k & "'and code_galalhasabh='" & code_g & "' and code_malalhasabh='" & code_m & "' and code_talalhasabh='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'and  code_t2alalhasabh =0  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
 
@@ -71,6 +72,7 @@ Try
 
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
 
                 End If
 
@@ -91,7 +93,7 @@ Try
                 qr22 = qr22 & "  union select '5' from p_mazaya_estekhdam_hesab where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "'   and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr22 = qr22 & "  union select '6' from p_kosorat_estekhdam_hesab where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "'   and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr22 = qr22 & "  union select '7' from p_shobe where code_k='" & code_k & "'and code_g='" & code_g & "' and code_m='" & code_m & "'   and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
-                qr22 = qr22 & "  union select '8' from p_ep_hasab where code_khp='" & code_k & "'and code_ghp='" & code_g & "' and code_mhp='" & code_m & "'   and code_thp='" & code_t & "' and code_t2hp='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'a  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
+                qr22 = qr22 & "  union select '8' from p_ep_hasab where code_khp='" & code_k & "'and code_ghp='" & code_g & "' and code_mhp='" & code_m & "'   and code_thp='" & code_t & "' and code_t2hp='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 qr22 = qr22 & "  union select '8' from p_ep_hasab where code_kalalhasabh='" & code_k & "'and code_galalhasabh='" & code_g & "' and code_malalhasabh='" & code_m & "'   and code_talalhasabh='" & code_t & "' and code_t2alalhasabh='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
                 Dim tbl22 As New DataTable
                 tbl22 = objDbfunctions.FunQry(qr22, DataType.DataTable)
@@ -99,6 +101,7 @@ Try
 
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
 
                 End If
             End If
@@ -301,7 +304,8 @@ Try
                         con.WriteToServer(dt3)
 
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                 End Using
@@ -375,7 +379,7 @@ Try
             TextBoxX1.Text = code_m1
             Form_tarif_hasab_Ertebat_Vabaste1.Dispose()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
