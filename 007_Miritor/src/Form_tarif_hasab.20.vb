@@ -99,6 +99,7 @@ Partial Public Class Form_tarif_hasab
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
+                Me.ComboBoxEx3.Text = Trim(dt.Rows(0).Item(2).ToString)
                 Me.TextboxX_chekad1.Text = Trim(dt.Rows(0).Item("Sagf").ToString)
                 Me.TextBoxX14.Text = Trim(dt.Rows(0).Item("code_boje").ToString)
                 ' The stored NoeEtebar and NoeMasraf numbers are used directly as list positions,
@@ -251,7 +252,8 @@ Partial Public Class Form_tarif_hasab
     End Sub
 
     ''' <summary>
-    ''' Shortcut keys shared by the code boxes: F2 new, F4 save, F5 delete, F6 print, F3 search.
+    ''' Shortcut keys shared by the code boxes: F2 new, F4 save, F6 print, F3 search. F5 (delete) is
+    ''' left to the form's KeyDown handler (KeyPreview), which sends it to del_kol for the open tab.
     ''' </summary>
     Private Sub TextBoxX1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX1.KeyUp, TextBoxX6.KeyUp, TextBoxX5.KeyUp
         If e.KeyCode = Keys.F2 Then
@@ -259,9 +261,6 @@ Partial Public Class Form_tarif_hasab
         End If
         If e.KeyCode = Keys.F4 Then
             Call sabt_kol()
-        End If
-        If e.KeyCode = Keys.F5 Then
-            Call del_k()
         End If
         If e.KeyCode = Keys.F6 Then
             Call print()
