@@ -146,6 +146,9 @@ Partial Public Class Form_tarif_hasab
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
             ' ShowDialog blocks until the report viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
         End If
         If TabControl1.SelectedTab.Name = "TabItem2" Then
             Dim myReport As New hesab_kol
@@ -155,6 +158,9 @@ Partial Public Class Form_tarif_hasab
             myReport.RecordSelectionFormula = "{kol_hasab.salmali}=" & id_salmali & " and  {kol_hasab.code_g}=" & code_g & " and {kol_hasab.code_a}='" & code_a & "' and {kol_hasab.code_sh}='" & code_sh & "' and {kol_hasab.code_b}='" & code_b & "' and {kol_hasab.code_da}='" & code_da & "' and {kol_hasab.code_dy}='" & code_dy & "'"
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
         End If
         If TabControl1.SelectedTab.Name = "TabItem3" Then
             Dim myReport As New hesab_moein
@@ -164,6 +170,9 @@ Partial Public Class Form_tarif_hasab
             myReport.RecordSelectionFormula = "{moein_hasab.salmali}=" & id_salmali & " and  {moein_hasab.code_g}=" & code_g & "and  {moein_hasab.code_k}=" & code_k & " and {moein_hasab.code_a}='" & code_a & "' and {moein_hasab.code_sh}='" & code_sh & "' and {moein_hasab.code_b}='" & code_b & "' and {moein_hasab.code_da}='" & code_da & "' and {moein_hasab.code_dy}='" & code_dy & "'"
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
         End If
         If TabControl1.SelectedTab.Name = "TabItem5" Then
             Dim myReport As New hesab_tafsily
@@ -173,6 +182,9 @@ Partial Public Class Form_tarif_hasab
             myReport.RecordSelectionFormula = "{tafsili_hasab.salmali}=" & id_salmali & " and  {tafsili_hasab.code_g}=" & code_g & "  and  {tafsili_hasab.code_k}=" & code_k & "  and  {tafsili_hasab.code_m}=" & code_m & " and {tafsili_hasab.code_a}='" & code_a & "' and {tafsili_hasab.code_sh}='" & code_sh & "' and {tafsili_hasab.code_b}='" & code_b & "' and {tafsili_hasab.code_da}='" & code_da & "' and {tafsili_hasab.code_dy}='" & code_dy & "'"
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
         End If
         If TabControl1.SelectedTab.Name = "TabItem22" Then
         End If
