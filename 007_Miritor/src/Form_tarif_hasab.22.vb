@@ -219,8 +219,8 @@ Partial Public Class Form_tarif_hasab
 
         End Try
 
-        ' While index 0 is selected the lists are refilled, but their visibility is left as it is.
-        If TabControl1.SelectedTabIndex = 0 Then Return
+        ' When the new tab is index 0 the lists are refilled, but their visibility is left as it is.
+        If TabControl1.Tabs.IndexOf(e.NewTab) = 0 Then Return
         ' Same year test as in TextBoxX14_KeyUp (> 1398 is >= 1399); keep the two in step. These
         ' lists are shown here and never hidden here.
         If salsalmali() > 1398 And NoeMali = 1 And (code_g = 7 Or code_g = 8) Then
