@@ -174,12 +174,12 @@ Partial Public Class Form_tarif_hasab
         code_t = 0
         TextBoxX6.Clear()
         TextBoxX5.Clear()
-        ' If the query fails, the exception is swallowed and TextBoxX1 keeps its previous text.
+        ' If the query fails, the exception is swallowed and TextBoxX1 is left empty.
         Try
             Dim X As ClsFunction = objDbfunctions
             TextBoxX1.Text = Val(X.FunQry(" select max(code_k) as max from kol_hasab where salmali=" & Trim(id_salmali) & "and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_g=" & code_g & " ", ClsFunction.DataType.Int16).ToString) + 1
         Catch ex As Exception
-
+            TextBoxX1.Clear()
         End Try
         TextBoxX2.Clear()
         TextBoxX13.Clear()
