@@ -4,16 +4,16 @@ Partial Public Class Form_tarif_hasab
     Private Sub DataGridView1_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         Try
             ' Selecting the current row highlights the whole row and not just the entered cell. If
-            ' the row or a cell value is Nothing, ToString throws and the fields after it keep
-            ' their earlier values.
+            ' the row is Nothing, the fields keep their earlier values. A missing cell value is
+            ' shown as an empty string.
             DataGridView1.CurrentRow.Selected = True
-            TextBoxX1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
-            TextBoxX2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+            TextBoxX1.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(0).Value))
+            TextBoxX2.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value))
 
             ' Cell 3 goes to TextBoxX13 and cell 2 goes to ComboBoxEx1. The other levels write
             ' cell 2 into ComboBoxEx3 instead.
-            TextBoxX13.Text = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)
-            ComboBoxEx1.Text = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString)
+            TextBoxX13.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(3).Value))
+            ComboBoxEx1.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(2).Value))
         Catch ex As Exception
 
         End Try
@@ -97,8 +97,12 @@ Partial Public Class Form_tarif_hasab
 
             CheckBoxX7.Checked = False
             If TabControl1.SelectedTab.Name = "TabItem1" Then
-                db_goroh_show()
-                reset_groh()
+                Try
+                    db_goroh_show()
+                    reset_groh()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 TextBoxX2.Enabled = False
                 ComboBoxEx3.Enabled = False
 
@@ -115,8 +119,12 @@ Partial Public Class Form_tarif_hasab
             End If
 
             If TabControl1.SelectedTab.Name = "TabItem2" Then
-                db_kol_show()
-                reset_kol()
+                Try
+                    db_kol_show()
+                    reset_kol()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 TextBoxX2.Enabled = True
                 ComboBoxEx3.Enabled = True
 
@@ -132,8 +140,12 @@ Partial Public Class Form_tarif_hasab
 
             If TabControl1.SelectedTab.Name = "TabItem3" Then
 
-                db_moein_show()
-                reset_moein()
+                Try
+                    db_moein_show()
+                    reset_moein()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
 
                 CheckBoxX7.Enabled = True
                 If code_g = 6 Or code_g = 7 Then
@@ -153,8 +165,12 @@ Partial Public Class Form_tarif_hasab
 
             End If
             If TabControl1.SelectedTab.Name = "TabItem5" Then
-                db_tafsli_show()
-                reset_tafsili()
+                Try
+                    db_tafsli_show()
+                    reset_tafsili()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 CheckBoxX7.Enabled = True
                 If code_g = 6 Or code_g = 7 Then
                     TextBoxX14.Enabled = True
@@ -172,8 +188,12 @@ Partial Public Class Form_tarif_hasab
 
             End If
             If TabControl1.SelectedTab.Name = "TabItem22" Then
-                db_tafsli2_show()
-                reset_tafsili2()
+                Try
+                    db_tafsli2_show()
+                    reset_tafsili2()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 CheckBoxX7.Enabled = True
                 If code_g = 6 Or code_g = 7 Then
                     TextBoxX14.Enabled = True
@@ -266,8 +286,12 @@ Partial Public Class Form_tarif_hasab
             End Try
             CheckBoxX7.Checked = False
             If TabControl1.SelectedTab.Name = "TabItem1" Then
-                db_goroh_show()
-                reset_groh()
+                Try
+                    db_goroh_show()
+                    reset_groh()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 TextBoxX2.Enabled = False
                 ComboBoxEx3.Enabled = False
 
@@ -281,8 +305,12 @@ Partial Public Class Form_tarif_hasab
             End If
 
             If TabControl1.SelectedTab.Name = "TabItem2" Then
-                db_kol_show()
-                reset_kol()
+                Try
+                    db_kol_show()
+                    reset_kol()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 TextBoxX2.Enabled = True
                 ComboBoxEx3.Enabled = True
 
@@ -296,8 +324,12 @@ Partial Public Class Form_tarif_hasab
 
             If TabControl1.SelectedTab.Name = "TabItem3" Then
 
-                db_moein_show()
-                reset_moein()
+                Try
+                    db_moein_show()
+                    reset_moein()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 CheckBoxX7.Enabled = True
                 TextBoxX2.Enabled = True
                 ComboBoxEx3.Enabled = True
@@ -316,8 +348,12 @@ Partial Public Class Form_tarif_hasab
 
             End If
             If TabControl1.SelectedTab.Name = "TabItem5" Then
-                db_tafsli_show()
-                reset_tafsili()
+                Try
+                    db_tafsli_show()
+                    reset_tafsili()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 CheckBoxX7.Enabled = True
                 TextBoxX2.Enabled = True
                 ComboBoxEx3.Enabled = True
@@ -330,8 +366,12 @@ Partial Public Class Form_tarif_hasab
 
             End If
             If TabControl1.SelectedTab.Name = "TabItem22" Then
-                db_tafsli2_show()
-                reset_tafsili2()
+                Try
+                    db_tafsli2_show()
+                    reset_tafsili2()
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
                 CheckBoxX7.Enabled = True
                 TextBoxX2.Enabled = True
                 ComboBoxEx3.Enabled = True
