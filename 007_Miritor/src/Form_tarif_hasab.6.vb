@@ -187,7 +187,7 @@ lbl_next:
         If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
             Dim cmd As New SqlCommand
             cmd.Connection = ClsFunction.setcon()
-            cmd.CommandText = " update goroh_hasab set sharh=@sharh,DateSabt=@DateSabt where code_g=@code_g and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+            cmd.CommandText = " update goroh_hasab set sharh=@sharh,DateSabt=@DateSabt where code_g=@code_g and salmali=" & Trim(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
             cmd.CommandType = CommandType.Text
             cmd.Parameters.AddWithValue("@code_g", TextBoxX1.Text)
             cmd.Parameters.AddWithValue("@sharh", Trim(TextBoxX13.Text))
