@@ -43,9 +43,9 @@ Partial Public Class Form_tarif_hasab
                 End If
 
 
-                ' Val reads the number at the start of the text, so the comparison is numeric, not
-                ' a text match.
-                If Val(TextBoxX14.Text) <> 1000 And Val(TextBoxX14.Text) <> 2000 And Val(TextBoxX14.Text) <> 3000 And Val(TextBoxX14.Text) <> 4000 And Val(TextBoxX14.Text) <> 5000 And Val(TextBoxX14.Text) <> 6000 And Val(TextBoxX14.Text) <> 7000 Then
+                ' Val reads the number at the start of the text, and the trimmed text must also be
+                ' exactly that number.
+                If (Val(TextBoxX14.Text) <> 1000 And Val(TextBoxX14.Text) <> 2000 And Val(TextBoxX14.Text) <> 3000 And Val(TextBoxX14.Text) <> 4000 And Val(TextBoxX14.Text) <> 5000 And Val(TextBoxX14.Text) <> 6000 And Val(TextBoxX14.Text) <> 7000) Or Trim(TextBoxX14.Text) <> CStr(Val(TextBoxX14.Text)) Then
                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX14.Focus()
                     Exit Sub
@@ -192,6 +192,11 @@ Partial Public Class Form_tarif_hasab
                                         ' and fiscal year plus one, so existing codes 4, 7 and 12
                                         ' give 13. Only the current office stores the code typed
                                         ' in TextBoxX1.
+                                        ' Outside groups 6 and 7, an account that already exists in
+                                        ' this office is not copied again.
+                                        If code_g <> 6 And code_g <> 7 And dtab.Rows.Count > 0 Then
+                                            Continue For
+                                        End If
                                         Dim co_moein As Integer = Val(objDbfunctions.FunQry(" select max(code_m) as max from moein_hasab where salmali=" & Val(dtabs1.Rows(k).Item(0).ToString) & "  and  code_a='" & dtabs.Rows(h).Item(0).ToString.Trim & "'  and code_sh='" & dtabs.Rows(h).Item(1).ToString.Trim & "' and code_b='" & dtabs.Rows(h).Item(2).ToString.Trim & "' and code_da='" & dtabs.Rows(h).Item(3).ToString.Trim & "' and code_dy='" & dtabs.Rows(h).Item(4).ToString.Trim & "' and  code_g=" & code_g & " and  code_k=" & code_k & "", ClsFunction.DataType.Int16).ToString) + 1
 
                                         Dim cmd1 As New SqlCommand
@@ -270,13 +275,13 @@ Partial Public Class Form_tarif_hasab
                         cmd1.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                         cmd1.Parameters.AddWithValue("@code_boje", Trim(TextBoxX14.Text))
                         cmd1.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
-                        ' Any exception from this insert sends the row down the update path, so
-                        ' saving an account that already exists edits it rather than adding a
-                        ' second row.
+                        ' A duplicate-key error from this insert sends the row down the update
+                        ' path, so saving an account that already exists edits it rather than
+                        ' adding a second row. Any other error is shown.
                         Try
                             cmd1.ExecuteNonQuery()
 
-                        Catch ex As Exception
+                        Catch ex As SqlException When ex.Number = 2627 Or ex.Number = 2601
                             Dim cmd2 As New SqlCommand
                             cmd2.Connection = ClsFunction.setcon
                             With cmd2
@@ -298,10 +303,9 @@ Partial Public Class Form_tarif_hasab
                             With cmd3
                                 .CommandType = CommandType.Text
                                 If CheckBox1.Checked = True Then
-                                    ' With CheckBox1 on, this update matches only on group, parent
-                                    ' and code, so the row with this code is rewritten in every
-                                    ' office and every fiscal year.
-                                    .CommandText = " update moein_hasab set name_m=@name_m , maheat_h=@maheat_h,sharh=@sharh,g_fahal=@g_fahal,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt  where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & Val(TextBoxX1.Text) & "'   "
+                                    ' With CheckBox1 on, this update is still limited to the
+                                    ' current office, since copies elsewhere carry their own codes.
+                                    .CommandText = " update moein_hasab set name_m=@name_m , maheat_h=@maheat_h,sharh=@sharh,g_fahal=@g_fahal,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt  where code_k='" & code_k & "'and code_g='" & code_g & "'and code_m='" & Val(TextBoxX1.Text) & "'and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
 
                                 Else
                                     ' This update is limited to the current office but not to one
@@ -323,6 +327,8 @@ Partial Public Class Form_tarif_hasab
                                 .Parameters.AddWithValue("@DateSabt", set_data.date_roze)
                                 .ExecuteNonQuery()
                             End With
+                        Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
 
 
