@@ -23,8 +23,8 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste1
     End Sub
 
     ''' <summary>
-    ''' Saves the row being edited in the active tab before the window closes. Every failure is
-    ''' swallowed, so a save error never blocks closing.
+    ''' Saves the row being edited in the active tab before the window closes. If saving the row
+    ''' of tabs 2 to 5 fails, the error is shown and the user may keep the window open.
     ''' </summary>
     Private Sub Form_tarif_hasab_Ertebat_Vabaste_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -62,7 +62,9 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste1
                 DataGridView5.EndEdit()
                 sabt_2(DataGridView5.CurrentCell.RowIndex)
             End If
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            e.Cancel = (MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = DialogResult.Retry)
         End Try
 
     End Sub
