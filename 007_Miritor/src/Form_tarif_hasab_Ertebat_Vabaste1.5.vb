@@ -40,7 +40,7 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste1
                         If isLinked = True Then
                             linkedFlag = 1
                         End If
-                        Dt_e.Rows.Add(Val(Form_tarif_hasab.dtُُSal.Rows(i).Item(0).ToString), Val(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString), Val(dr.Rows(j).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, 1, Trim(Form_tarif_hasab.code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy, Trim(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString & dr.Rows(j).Item(0).ToString))
+                        Dt_e.Rows.Add(Val(Form_tarif_hasab.dtُُSal.Rows(i).Item(0).ToString), Val(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString), Val(dr.Rows(j).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, linkedFlag, Trim(Form_tarif_hasab.code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy, Trim(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString & dr.Rows(j).Item(0).ToString))
                     Next
                 End If
             Next
