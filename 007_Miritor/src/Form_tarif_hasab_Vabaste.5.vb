@@ -107,6 +107,9 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
         If Pmsgbox.ShowMessage(1, "آیا می خواهید کد " & TextBox1.Text & " حذف شود؟", "پیغام ", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
             Dim s2 As String = ""
+            ' Group 8 subgroups are saved in the current fiscal year only (sabt2), so they are deleted there only.
+            Dim y As String = ""
+            If Val(TextBoxX8.Text) = 8 Then y = " and salmali=" & sal
             If TabControl1.SelectedTab.Name = "TabItem2" Then
                 code_m = Trim(TextBox1.Text)
             End If
@@ -120,9 +123,9 @@ Partial Public Class Form_tarif_hasab_Vabaste
                 s2 = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "' and code_m3 ='" & Trim(TextBox1.Text) & "' "
             End If
             objDbfunctions.FunQry(" delete from zirgroh_vabaste where   code_groh ='" & Replace(Trim(TextBoxX8.Text), "'", "''") & "' and " & _
-                                "code_m='" & code_m & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & s2, _
+                                "code_m='" & code_m & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & s2 & y, _
                                                                            ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & Replace(Trim(TextBoxX8.Text), "'", "''") & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & s2, _
+            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & Replace(Trim(TextBoxX8.Text), "'", "''") & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & s2 & y, _
                                                                        ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry(" delete from AddressAll where   v1 ='" & Replace(Trim(TextBoxX8.Text), "'", "''") & "' and v2='" & code_m & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & s2, _
                                                                       ClsFunction.DataType.DataTable)
