@@ -17,7 +17,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
     ''' <summary>
     ''' Proposes the next free code for the level of the selected tab and clears the entry fields.
-    ''' Any exception is swallowed, and the steps after the failing line are skipped.
+    ''' Any exception is shown to the user (not on the group tab), and the steps after the failing line are skipped.
     ''' </summary>
     Private Sub reset2()
         Try
@@ -89,7 +89,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
             CheckBoxX1.Checked = False
 
         Catch ex As Exception
-
+            ' sabt also calls this on the group tab, which has no subgroup column and was already reset by reset1.
+            If TabControl1.SelectedTab.Name <> "TabItem1" Then Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
