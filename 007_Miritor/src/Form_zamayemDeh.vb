@@ -20,7 +20,7 @@ Public Class Form_zamayemDeh
                                            ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Dim a As Integer
-        For a = 0 To GridEX1.RowCount - 1
+        For a = 0 To dt.Rows.Count - 1
             Dim writeData As Byte()
             Try
                 ' The temp file name must match the one written when opening: id, " - ",
@@ -63,6 +63,8 @@ Public Class Form_zamayemDeh
 
     Private Sub ButtonX6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX6.Click
         Dim a As Integer
+        ' Writes edited copies back to the database before they are cleared.
+        Form_P_zamayem_FormClosing(Me, New System.Windows.Forms.FormClosingEventArgs(CloseReason.None, False))
         For a = 0 To GridEX1.RowCount - 1
             Try
                 ' Clears earlier copies so files are re-extracted from the database.
