@@ -270,12 +270,13 @@ Partial Public Class Frm_KososoiyatAvamel
                     command.Parameters.AddWithValue("@sabt", 1)
 
 
-                    ' A SqlException on one row is swallowed and the loop moves to the next row,
-                    ' with no message. Other exception types leave Save immediately.
+                    ' A SqlException on one row shows a message and leaves Save with the grid
+                    ' still in edit mode. Other exception types leave Save immediately.
                     Try
                         command.ExecuteNonQuery()
                     Catch ex As SqlClient.SqlException
-
+                        Pmsgbox.ShowMessage(1, "ثبت آیتم " & Trim(DataGridView1.GetRow(i).Cells(0).Value.ToString) & " انجام نشد" & vbCrLf & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
 
@@ -355,7 +356,8 @@ Partial Public Class Frm_KososoiyatAvamel
                     Try
                         command.ExecuteNonQuery()
                     Catch ex As SqlClient.SqlException
-
+                        Pmsgbox.ShowMessage(1, "ثبت آیتم " & Trim(DataGridView1.GetRow(i).Cells(0).Value.ToString) & " انجام نشد" & vbCrLf & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                 End If
@@ -424,7 +426,8 @@ Partial Public Class Frm_KososoiyatAvamel
                     Try
                         command.ExecuteNonQuery()
                     Catch ex As SqlClient.SqlException
-
+                        Pmsgbox.ShowMessage(1, "ثبت آیتم " & Trim(DataGridView1.GetRow(i).Cells(0).Value.ToString) & " انجام نشد" & vbCrLf & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                 End If
@@ -495,7 +498,8 @@ Partial Public Class Frm_KososoiyatAvamel
                     Try
                         command.ExecuteNonQuery()
                     Catch ex As SqlClient.SqlException
-
+                        Pmsgbox.ShowMessage(1, "ثبت آیتم " & Trim(DataGridView1.GetRow(i).Cells(0).Value.ToString) & " انجام نشد" & vbCrLf & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
 
@@ -503,8 +507,8 @@ Partial Public Class Frm_KososoiyatAvamel
         End If
 
 
-        ' The grid is reloaded even if some rows failed silently, so the grid shows what the
-        ' database holds. After that, editing is locked again, Save is disabled, and the key
+        ' The grid is reloaded so it shows what the database holds. After that, editing is
+        ' locked again, Save is disabled, and the key
         ' columns 0, 1 and 16 become read-only.
         Dbshow()
         DataGridView1.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False
