@@ -33,6 +33,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     DataGridView1.RootTable.Columns(3).EditType = Janus.Windows.GridEX.EditType.NoEdit
                     DataGridView1.RootTable.Columns(4).EditType = Janus.Windows.GridEX.EditType.NoEdit
                     DataGridView1.RootTable.Columns(5).EditType = Janus.Windows.GridEX.EditType.NoEdit
+                    DataGridView1.RootTable.Columns(6).EditType = Janus.Windows.GridEX.EditType.NoEdit
                     DataGridView1.RootTable.Columns(7).EditType = Janus.Windows.GridEX.EditType.NoEdit
                     DataGridView1.RootTable.Columns(8).EditType = Janus.Windows.GridEX.EditType.NoEdit
                     DataGridView1.RootTable.Columns(9).EditType = Janus.Windows.GridEX.EditType.NoEdit
@@ -172,7 +173,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     ' After the move, a picker opens by itself only when the new cell is blank.
                     ' For columns 3, 5 and 7, the cell to the left (2, 4 or 6) must also hold a
                     ' value above 1000.
-                    If ((DataGridView1.CurrentColumn.Index = 3 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) > 1000) Or (DataGridView1.CurrentColumn.Index = 5 And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) > 1000) Or (DataGridView1.CurrentColumn.Index = 7 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 1000)) And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
+                    If ((DataGridView1.CurrentColumn.Index = 3 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) > 1000) Or (DataGridView1.CurrentColumn.Index = 5 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) > 1000) Or (DataGridView1.CurrentColumn.Index = 7 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 1000)) And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
                         F1_Frm_Entekhab.Noe = 1
                         F1_Frm_Entekhab.ShowDialog()
                         endedite()
@@ -180,6 +181,7 @@ Partial Public Class Frm_KososoiyatAvamel
                     ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_fensaro1.SelectedIndex = 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
                         F1_Frm_Entekhab.Noe = 2
                         F1_Frm_Entekhab.ShowDialog()
+                        endedite()
                         Exit Sub
                     ElseIf DataGridView1.CurrentColumn.Index = 8 And DataGridView1.RootTable.Columns(2).EditType <> Janus.Windows.GridEX.EditType.NoEdit And Combobox_fensaro1.SelectedIndex <> 0 And DataGridView1.CurrentRow.Cells(DataGridView1.CurrentColumn.Index).Value.ToString.Trim = "" Then
                         If DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim = "حکمی" Then
