@@ -206,14 +206,15 @@ Partial Public Class Frm_KososoiyatAvamel
                     Else
                         com54.Parameters.AddWithValue("@mah_etabar", 0)
                     End If
-                    ' A SqlException from the write is caught and dropped, so execution continues
-                    ' to the dialog. Any other exception reaches the outer Catch and shows the
+                    ' A SqlException from the write is shown and the method returns without
+                    ' opening the dialog. Any other exception reaches the outer Catch and shows the
                     ' select-a-row message.
                     Try
                         com54.ExecuteNonQuery()
 
                     Catch ex As SqlException
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
 
@@ -272,7 +273,8 @@ Partial Public Class Frm_KososoiyatAvamel
                         com54.ExecuteNonQuery()
 
                     Catch ex As SqlException
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                 End If
@@ -332,14 +334,15 @@ Partial Public Class Frm_KososoiyatAvamel
                         com54.ExecuteNonQuery()
 
                     Catch ex As SqlException
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                 End If
 
             End If
             ' The dialog always opens once validation passes, including when the save block was
-            ' skipped or its write raised a SqlException. In those cases column 19 holds whatever
+            ' skipped. In that case column 19 holds whatever
             ' it held before, which may be empty for an item never saved.
             D_Frm_Av_mazaya_Mohasebat.code_estakhdam = Me.te1.Text.Trim
             ' Column 19 is read after any insert assigned it, so the dialog gets the same key that
