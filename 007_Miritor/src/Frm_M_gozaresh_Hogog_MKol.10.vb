@@ -204,7 +204,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                             name_kar_et_mah = sa_k_Et_Mah.ToString
                         End If
-                        If satr_karkard = "0" Then
+                        If satr_karkard = "" Then
                             satr_karkard = name_kar_et_mah
                         Else
                             satr_karkard = satr_karkard + vbNewLine + name_kar_et_mah
@@ -214,9 +214,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                 Else
 
 
-                    Dim name_kar_et_mah2 As String = "0"
+                    Dim name_kar_et_mah2 As String = ""
 
-                    If satr_karkard = "0" Then
+                    If satr_karkard = "" Then
                         satr_karkard = name_kar_et_mah2
                     Else
                         satr_karkard = satr_karkard + vbNewLine + name_kar_et_mah2
