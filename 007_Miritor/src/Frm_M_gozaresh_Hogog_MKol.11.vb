@@ -164,7 +164,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         If rooz > 0 And (saat = 0 And daghighe = 0) Then
                             eydy = rooz.ToString
                         End If
-                        If satr_karkard = "0" Then
+                        If satr_karkard = "" Then
                             satr_karkard = eydy
                         Else
                             satr_karkard = satr_karkard & vbCrLf & eydy
@@ -174,8 +174,8 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     Next
                 Else
                     Dim eydy As String
-                    eydy = "0"
-                    If satr_karkard = "0" Then
+                    eydy = ""
+                    If satr_karkard = "" Then
                         satr_karkard = eydy
                     Else
                         satr_karkard = satr_karkard & vbCrLf & eydy
@@ -526,6 +526,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         ' ShowDialog blocks until the viewer window is closed.
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
 
