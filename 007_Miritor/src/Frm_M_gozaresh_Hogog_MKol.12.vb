@@ -155,7 +155,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                             eydi_s = roz.ToString
                         End If
 
-                        If h_mashmol_ezafeKari = "0" Then
+                        If h_mashmol_ezafeKari = "" Then
                             h_mashmol_ezafeKari = eydi_s
                         Else
                             h_mashmol_ezafeKari = h_mashmol_ezafeKari & vbNewLine & eydi_s
