@@ -6,7 +6,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         Try
             print1()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -227,7 +227,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     sum_daryafti = Val(DataGridView1.Rows(row_count).Cells(s).Value.ToString) - sum_mohasebe_hogog_mogarrymahaval - sum_mohasebe_hogog_moafiat_mostamar
                     If ezafekari = False Then
                         dt_majmoo_kosouret = New DataTable
-                        dt_majmoo_kosouret = FillFishQuery("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_p=@code_p     and code_a=@code_a  and code_sh=" &
+                        dt_majmoo_kosouret = FillFishQuery("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_estakhdam=@code_estakhdam and code_p=@code_p     and code_a=@code_a  and code_sh=" &
     "@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and sal_jari=@sal_jari" &
               " and mah_jari=@mah_jari  and name_amalkar=N'" & "مالیات اضافه کاری" & "'   ", row_count, Nothing)
 
