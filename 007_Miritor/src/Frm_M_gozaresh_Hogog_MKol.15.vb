@@ -138,7 +138,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             kolhogoghHame = 12
         End If
         If kolhogoghHame > 12 Then
-            kolhogoghHame = 12
+            kolhogoghHame = Math.Max(12, Math.Max(dtsum_moavage.Rows.Count, DT_FISH_khales.Rows.Count))
         End If
         Dim dt1 As New DataTable
         Dim tarikh_hesab As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01"
