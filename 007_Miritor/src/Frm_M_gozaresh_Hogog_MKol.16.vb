@@ -94,17 +94,17 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     Else
                         backup.SetParameterValue("Noe", "فیش حقوق ماه")
                     End If
-                    ' Errors here and in the outer blocks are swallowed, so a failed print shows
-                    ' no message.
+                    ' Errors here and in the report setup are shown in a message. The outermost
+                    ' block still swallows its own errors.
                     Try
                         Form_gozaresh.CrystalReportViewer1.ReportSource = backup
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
 
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End If
         Catch ex As Exception
@@ -117,7 +117,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         Try
             Call print1()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -220,7 +220,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     End Try
 
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End If
         Catch ex As Exception
