@@ -202,6 +202,8 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             ' A total population of zero would make every share a division by zero, so nothing is
             ' shown or printed.
             If jam_dh = 0 Then
+                rp.Close()
+                rp.Dispose()
                 Exit Sub
             End If
 
@@ -285,9 +287,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         rp.SetParameterValue("mablag_pardakhty", mablag_gozaresh)
         Dim tt As New DataTable
         ' The account is the personal one with the latest execution date on or before the first
-        ' day of the selected month. The month is not zero-padded in this string.
+        ' day of the selected month. The month is zero-padded to two digits in this string.
         tt = FishTable(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p",
-            "@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01",
+            "@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01",
             "@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         Dim shomarhesab As String = ""
         If tt.Rows.Count > 0 Then shomarhesab = Trim(tt.Rows(0).Item(0).ToString)
@@ -370,7 +372,10 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
             End If
         Catch ez As Exception
-
+            MessageBox.Show(ez.Message)
+        Finally
+            rp.Close()
+            rp.Dispose()
         End Try
 
 
