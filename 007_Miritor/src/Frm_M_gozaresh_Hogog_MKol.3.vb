@@ -180,8 +180,10 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         ' report form.
         If F_Frm_Ev_Etelaate_Mahane_Fardi2.Visible = True Then codegirande = Trim(F_Frm_Ev_Etelaate_Mahane_Fardi2.t6.Text)
         ' Keeps only entries that parse as numbers, written in invariant form, for the IN list.
-        ' For example, " 12, 7 ,x" becomes "(12,7)". Empty input becomes "()".
-        codegirande = "(" & FormatCodeList(codegirande) & ")"
+        ' For example, " 12, 7 ,x" becomes "(12,7)". Empty input becomes "(NULL)", which matches no row.
+        codegirande = FormatCodeList(codegirande)
+        If codegirande = "" Then codegirande = "NULL"
+        codegirande = "(" & codegirande & ")"
         ' This takes loans whose first instalment falls on or before the chosen year and month.
         ' For example, with year 1402 and month 5, it matches 1401/12 and 1402/5 but not 1402/6.
         ' Str_where is always empty here, so the condition starts directly with the bracket.
