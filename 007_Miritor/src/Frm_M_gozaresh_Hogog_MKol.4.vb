@@ -72,7 +72,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
               If dt.Rows.Count > 0 Then
                 DataGridView1.Rows(k).Cells(i).Value = Val(dt.Rows(0)(0).ToString) + mablag_mamoriyat
-                sum = sum + Val(dt.Rows(0)(0).ToString) + mablag_mamoriyat
+                sum += mablag_mamoriyat
               Else
                 DataGridView1.Rows(k).Cells(i).Value = mablag_mamoriyat
                 sum += mablag_mamoriyat
@@ -97,7 +97,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             If Not (Trim(DataGridView1.Columns(i).HeaderText) = "جمع مزایا" Or Trim(DataGridView1.Columns(i).HeaderText) = "خالص پرداختی") Then
               If dt.Rows.Count > 0 Then
                 DataGridView1.Rows(k).Cells(i).Value = Val(dt.Rows(0)(0).ToString) + sh_maz
-                sum = sum + Val(dt.Rows(0)(0).ToString) + sh_maz
+                sum += sh_maz
               Else
                 DataGridView1.Rows(k).Cells(i).Value = sh_maz
                 sum += sh_maz
