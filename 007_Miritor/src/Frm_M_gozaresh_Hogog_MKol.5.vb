@@ -203,16 +203,16 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                             sum_ham_moafagh = ek.ToString
                         End If
 
-                        If nobate_kar = "0" Then
+                        If nobate_kar = "" Then
                             nobate_kar = sum_ham_moafagh
                         Else
                             nobate_kar = nobate_kar & vbNewLine & sum_ham_moafagh
                         End If
                     Next
                 Else
-                    Dim tedad_sati3 As String = "0"
+                    Dim tedad_sati3 As String = ""
 
-                    If nobate_kar = "0" Then
+                    If nobate_kar = "" Then
                         nobate_kar = tedad_sati3
                     Else
                         nobate_kar = nobate_kar & vbNewLine & tedad_sati3
