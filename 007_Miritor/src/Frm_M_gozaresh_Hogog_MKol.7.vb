@@ -303,7 +303,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
