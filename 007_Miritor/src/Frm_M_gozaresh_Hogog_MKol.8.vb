@@ -358,7 +358,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
         Try
             ' "taki" opens the report in a modal viewer. Any other value sends one uncollated
-            ' copy, pages 1 to 1000, to the printer. Errors in either case are ignored.
+            ' copy, pages 1 to 1000, to the printer. Errors in either case are shown to the user.
             If noe = "taki" Then
                 Form_gozaresh.CrystalReportViewer1.ReportSource = RptFish
                 Form_gozaresh.ShowDialog()
@@ -366,7 +366,10 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                 RptFish.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            RptFish.Close()
+            RptFish.Dispose()
         End Try
     End Sub
 
