@@ -225,9 +225,15 @@ out:
 
             setNoeNarmafzar()
             F_Frm_Ev_Etelaate_Mahane_Fardi2.ShowDialog()
-            F_Frm_Ev_Etelaate_Mahane_Fardi2.Dispose()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", _
+               MessageBoxButtons.OK, _
+             MessageBoxIcon.Error, _
+             MessageBoxDefaultButton.Button1, _
+             MessageBoxOptions.RightAlign, _
+             MsgBoxStyle.OkOnly)
+        Finally
+            If F_Frm_Ev_Etelaate_Mahane_Fardi2 IsNot Nothing Then F_Frm_Ev_Etelaate_Mahane_Fardi2.Dispose()
         End Try
     End Sub
 
@@ -288,9 +294,15 @@ out:
         Try
             setNoeNarmafzar()
             G_Frm_M_Mohasebe_moavage.ShowDialog()
-            G_Frm_M_Mohasebe_moavage.Dispose()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", _
+               MessageBoxButtons.OK, _
+             MessageBoxIcon.Error, _
+             MessageBoxDefaultButton.Button1, _
+             MessageBoxOptions.RightAlign, _
+             MsgBoxStyle.OkOnly)
+        Finally
+            If G_Frm_M_Mohasebe_moavage IsNot Nothing Then G_Frm_M_Mohasebe_moavage.Dispose()
         End Try
 
     End Sub
