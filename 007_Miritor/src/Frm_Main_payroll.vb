@@ -35,7 +35,7 @@ Partial Public Class Frm_Main_payroll
     ''' several items by position, go from the highest position down, or the wrong items are
     ''' removed.
     ''' </summary>
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     ''' <summary>
     ''' With bRevert False this returns the window's own modifiable copy of the system menu. Calling
     ''' it with bRevert True restores the default system menu and undoes any earlier RemoveMenu
