@@ -101,7 +101,7 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             If DtShobe.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "کد سازمان در تعریف شعبه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
-            ElseIf Trim(DtShobe.Rows(0).Item("CodeSazman").ToString) = 0 Then
+            ElseIf Val(DtShobe.Rows(0).Item("CodeSazman").ToString) = 0 Then
                 Pmsgbox.ShowMessage(1, "کد سازمان در تعریف شعبه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
             ElseIf Val(DtShobe.Rows(0).Item("shomare_shobe").ToString) = "0" Then
@@ -176,7 +176,6 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             Dim namefilekeep As String = codesazman
 
 
-            Dim datareport As New DataTable
             ' Left-pads with zeros to a fixed width and never truncates. For example, "123"
             ' becomes "000123".
             If Len(codesazman.Trim) < 6 Then
@@ -222,20 +221,14 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
                 End Try
                 Dim rowparvaneh As String = ""
                 Dim mabadadi As String
-                ' Header total. Unlike the detail query, this sum has no bank-account join and no
-                ' amount filter.
-                datareport = objDbfunctions.FunQry(" select sum(mabalg_joze) from p_As_Pardakht_alalhasab_show " & _
- " where     p_As_Pardakht_alalhasab_show.salmali='" & SqlText(set_data.id_salmali) & "' and  p_As_Pardakht_alalhasab_show.code='" & SqlText(M_Frm_As_Pardakht_alalhasab.t1.Text.Trim) & "'" & _
-" and  sal='" & SqlText(t1.Text.Trim) & "' and mah='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "' " & _
-"     and code_a='" & SqlText(set_data.code_a) & "'" & _
-" and code_sh='" & SqlText(set_data.code_sh) & "'" & _
-" and code_b='" & SqlText(set_data.code_b) & "'" & _
-" and code_da='" & SqlText(set_data.code_da) & "'" & _
-" and code_dy='" & SqlText(set_data.code_dy) & "'" & _
-"    " & addpersonel, ClsFunction.DataType.DataTable)
+                ' The header total is the sum of the detail line amounts, each rounded as its line is.
                 ' Math.Round uses banker's rounding by default, so 2.5 becomes 2 and 3.5 becomes
                 ' 4.
-                mabadadi = Trim(Math.Round(datareport.Rows(0).Item(0)).ToString)
+                Dim jamMablag As Decimal = 0
+                For Each r As DataRow In dt.Rows
+                    jamMablag = jamMablag + Math.Round(CDec(r.Item("mabalg_joze")))
+                Next
+                mabadadi = Trim(jamMablag.ToString)
 
                 If Len(mabadadi.Trim) < 15 Then
                     For t As Integer = 1 To 15 - Len(mabadadi.Trim)
@@ -344,6 +337,7 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
                 objDbfunctions.FunQry(" update p_shobe set CodeMarhale='" & Val(TCodeMarhale.Text).ToString & "' where code_shobe in (select code_shobe from p_sazeman where " & ClsFunction.toPersianSQL("name_sazeman like N'%ملی%'") & " )", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
 
@@ -464,10 +458,9 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             myReport.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             myReport.SetParameterValue("codeshobe", codeshobe)
 
-            myReport.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0).Item("shomare_shobe").ToString))
-            ' Neither code is padded in this method, so this name matches the written file only
-            ' when the branch code already has four digits.
-            myReport.SetParameterValue("namefile", codesazman & codeshobe & "." & ClsFunction.set_mah(c1.SelectedIndex + 1).ToString)
+            myReport.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0).Item("name_shobe").ToString))
+            ' The branch code is padded to four digits here, as in the written file name.
+            myReport.SetParameterValue("namefile", codesazman & codeshobe.PadLeft(4, "0"c) & "." & ClsFunction.set_mah(c1.SelectedIndex + 1).ToString)
 
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
@@ -475,6 +468,7 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
 
