@@ -102,7 +102,7 @@ Public Class G_Frm_M_ListBankMelli1Asli
     ''' <summary>
     ''' Builds the transfer file. The steps run in this order: validate, query lines, pad codes,
     ''' choose folder, clear folder, write WK.TXT, rename, store stage code. Any exception ends the
-    ''' click with no message, and later steps do not run.
+    ''' click with an error message, and later steps do not run.
     ''' </summary>
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Try
@@ -135,7 +135,7 @@ Public Class G_Frm_M_ListBankMelli1Asli
                 Pmsgbox.ShowMessage(1, "کد سازمان در تعریف شعبه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
-            If Trim(DtShobe.Rows(0)("CodeSazman").ToString) = 0 Then
+            If Val(DtShobe.Rows(0)("CodeSazman").ToString) = 0 Then
                 Pmsgbox.ShowMessage(1, "کد سازمان در تعریف شعبه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
@@ -210,7 +210,6 @@ Public Class G_Frm_M_ListBankMelli1Asli
 
             End If
             Dim codesherkat As String = CodeSazman
-            Dim DtWKMeli As New DataTable
             ' The order of these blocks matters. A 5-character organisation code becomes 6
             ' ("12345" becomes "012345"), a 4-character code stays as it is, and a shorter code
             ' becomes 4 ("123" becomes "0123"). Longer values are never cut.
@@ -269,16 +268,15 @@ Public Class G_Frm_M_ListBankMelli1Asli
 
                 End Try
                 Dim baghimandehazdastbord1000 As String = ""
-                If CheckBox1.Checked = False Then
-                    DtWKMeli = objDbfunctions.FunQry(" select sum(magdar) from p_As_Pardakht_Hogog_Mohasebe  where     p_As_Pardakht_Hogog_Mohasebe.salmali='" & set_data.id_salmali & "' and  p_As_Pardakht_Hogog_Mohasebe.code='" & QuoteSql(M_Frm_As_Pardakht_Hogog1A.t1.Text.Trim) & "' and  sal_jari='" & QuoteSql(t1.Text.Trim) & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'         and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & strok & "", ClsFunction.DataType.DataTable)
-                Else
-                    DtWKMeli = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  name_amalkar like N'%پايان كار%' and   sal_jari='" & QuoteSql(t1.Text.Trim) & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'         and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & strok & "", ClsFunction.DataType.DataTable)
-                End If
-
-                ' The header total is rounded to whole units. Math.Round rounds a .5 to the even
+                ' The header total is the sum of the detail line amounts, each rounded to whole
+                ' units. Math.Round rounds a .5 to the even
                 ' neighbour, so 1234.5 gives 1234 and 1235.5 gives 1236. It is padded to 15
                 ' digits: 1500000 becomes 000000001500000.
-                Dim StrMablagandehaz As String = Trim(Math.Round(DtWKMeli.Rows(0)(0)).ToString)
+                Dim jamKol As Decimal = 0
+                For Each r As DataRow In Dtvm.Rows
+                    jamKol += Math.Round(Convert.ToDecimal(r("magdar")))
+                Next
+                Dim StrMablagandehaz As String = Trim(jamKol.ToString)
                 If Len(StrMablagandehaz.Trim) < 15 Then
                     For i = 1 To 15 - Len(StrMablagandehaz.Trim)
                         StrMablagandehaz = "0" + StrMablagandehaz
@@ -372,7 +370,7 @@ Public Class G_Frm_M_ListBankMelli1Asli
                 objDbfunctions.FunQry(" update p_shobe set CodeMarhale='" & Val(TCodeMarhale.Text).ToString & "' where code_shobe in (select code_shobe from p_sazeman where " & ClsFunction.toPersianSQL("name_sazeman like N'%ملی%'") & " )", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -501,7 +499,7 @@ Public Class G_Frm_M_ListBankMelli1Asli
             G_Frm_M_ListMaliyat.TextBox5.Text = Val(DtMeliYane.Rows(0)(0).ToString)
             dtm.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             dtm.SetParameterValue("codeshobe", CodeShobe)
-            dtm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0)("shomare_shobe").ToString))
+            dtm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0)("name_shobe").ToString))
             ' The report's file name ends in the ClsFunction.set_mah month text, not the stage
             ' code used when the file is renamed.
             dtm.SetParameterValue("namefile", CodeSazman & CodeShobe & "." & ClsFunction.set_mah(c1.SelectedIndex + 1).ToString)
@@ -509,7 +507,7 @@ Public Class G_Frm_M_ListBankMelli1Asli
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
