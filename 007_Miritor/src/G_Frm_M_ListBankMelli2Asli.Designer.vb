@@ -334,7 +334,7 @@ Partial Class G_Frm_M_ListBankMelli2Asli
         '
         Me.TdateVariz.Border.Class = "TextBoxBorder"
         Me.TdateVariz.Location = New System.Drawing.Point(161, 33)
-        Me.TdateVariz.MaxLength = 4
+        Me.TdateVariz.MaxLength = 32767
         Me.TdateVariz.Name = "TdateVariz"
         Me.TdateVariz.NoeEjbariAll = fensaro.NoeEjbariAll.ندارد
         Me.TdateVariz.ShortcutsEnabled = False
