@@ -86,7 +86,7 @@ Public Class G_Frm_M_ListBankMelli2Asli
             tadadzan = 0
             jammazamazamashmolbadastmozd = 0
 
-            If t1.TextLength < 4 Then
+            If t1.TextLength < 4 Or Not IsNumeric(t1.Text.Trim()) Then
                 Pmsgbox.ShowMessage(1, "لطفا سال مورد نظر را وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, _
                MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -106,7 +106,7 @@ Public Class G_Frm_M_ListBankMelli2Asli
                 Exit Sub
             End If
 
-            If Trim(DtShobe.Rows(0).Item("CodeSazman").ToString) = 0 Then
+            If Val(DtShobe.Rows(0).Item("CodeSazman").ToString) = 0 Then
                 Pmsgbox.ShowMessage(1, "کد سازمان در تعریف شعبه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, _
                 MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -186,8 +186,6 @@ Public Class G_Frm_M_ListBankMelli2Asli
             End If
             Dim ShKarfarma As String = SarparastiCode
 
-            Dim dt2 As New DataTable
-
             If Len(SarparastiCode.Trim) < 6 And Len(SarparastiCode.Trim) > 4 Then
                 For i2 As Integer = 1 To 6 - Len(SarparastiCode.Trim)
                     SarparastiCode = "0" + SarparastiCode
@@ -244,18 +242,7 @@ Public Class G_Frm_M_ListBankMelli2Asli
                 End Try
                 Dim tarikh_vorod As String = ""
 
-                If CheckBox1.Checked = False Then
-
-
-                    dt2 = objDbfunctions.FunQry(" select sum(magdar) from p_As_Pardakht_HogogMazya_Mohasebe  where  " & _
-                                                "   p_As_Pardakht_HogogMazya_Mohasebe.salmali='" & set_data.id_salmali & "' and  p_As_Pardakht_HogogMazya_Mohasebe.code='" & M_Frm_As_Pardakht_Hogog1.t1.Text.Trim & "' and  sal_jari='" & t1.Text.Trim() & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'    " & _
-                                              "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & ghamsalmali, ClsFunction.DataType.DataTable)
-                Else
-                    dt2 = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  name_amalkar like N'%پايان كار%' and   sal_jari='" & t1.Text.Trim() & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'    " & _
-                                            "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & ghamsalmali, ClsFunction.DataType.DataTable)
-
-                End If
-                Dim jam As String = Trim(Math.Round(dt2.Rows(0)(0)).ToString)
+                Dim jam As String = Trim(Math.Round(dt.Compute("Sum(magdar)", "")).ToString)
 
                 If Len(jam.Trim) < 15 Then
                     For i As Integer = 1 To 15 - Len(jam.Trim)
@@ -331,7 +318,8 @@ Public Class G_Frm_M_ListBankMelli2Asli
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, _
+            MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub G_Frm_M_ListBime_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -347,7 +335,7 @@ Public Class G_Frm_M_ListBankMelli2Asli
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
 
         Try
-            If t1.TextLength < 4 Then
+            If t1.TextLength < 4 Or Not IsNumeric(t1.Text.Trim()) Then
                 Pmsgbox.ShowMessage(1, "لطفا سال مورد نظر را وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, _
                MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -471,8 +459,10 @@ Public Class G_Frm_M_ListBankMelli2Asli
             G_Frm_M_ListMaliyat.TextBox5.Text = Val(dt2.Rows(0)(0).ToString)
             frm.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             frm.SetParameterValue("codeshobe", shomare_shobe)
-            frm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0).Item("shomare_shobe").ToString))
-            frm.SetParameterValue("namefile", SarparastiCode & shomare_shobe & "." & ClsFunction.set_mah(c1.SelectedIndex + 1).ToString)
+            frm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0).Item("name_shobe").ToString))
+            ' The written file's name, its codes padded as the disk button pads them.
+            Dim SarparastiCodeFile As String = If(SarparastiCode.Length > 4, SarparastiCode.PadLeft(6, "0"c), SarparastiCode.PadLeft(4, "0"c))
+            frm.SetParameterValue("namefile", SarparastiCodeFile & shomare_shobe.PadLeft(4, "0"c) & "." & CodeMarhale.PadLeft(If(SarparastiCodeFile.Length > 4, 6, 4), "0"c))
 
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = frm
