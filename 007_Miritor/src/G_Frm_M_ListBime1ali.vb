@@ -46,12 +46,17 @@ Public Class G_Frm_M_ListBime1ali
             Catch ex As Exception
 
             End Try
-            If Me.t1.TextLength < 4 Then
+            If Me.t1.TextLength < 4 OrElse Not System.Text.RegularExpressions.Regex.IsMatch(Me.t1.Text.Trim, "^[0-9]+$") Then
                 Pmsgbox.ShowMessage(1, "لطفا سال مورد نظر را وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
             objDbfunctions.FunQry(" delete  from " & _
-                                  "p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+                                  "p_M_Mohasebe_HogogShowKoliFuShow " & _
+                                  " where  code_a='" & set_data.code_a & "' " & _
+                                  " and code_sh='" & set_data.code_sh & "'" & _
+                                  " and code_b='" & set_data.code_b & "'" & _
+                                  " and code_da='" & set_data.code_da & "'" & _
+                                  " and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
             objDbfunctions.FunQry(" insert into " & _
                                   " p_M_Mohasebe_HogogShowKoliFuShow " & _
@@ -240,6 +245,7 @@ Public Class G_Frm_M_ListBime1ali
             Form_gozaresh.CrystalReportViewer1.ReportSource = m_rpt
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub G_Frm_M_ListBime_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
