@@ -67,11 +67,12 @@ Partial Public Class G_Frm_M_ListBime2
         End If
         '---- پیدا کردن کد کارگاه
         _dt_Kargah_Show = objDbfunctions.FunQry("SELECT shomare_kargah,name_kargah,code_kargah  from p_kargah_show  where  " & _Where_Kargah & " code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    order by code_kargah", ClsFunction.DataType.DataTable)
-        ' _Where_Kargah becomes a code_kargah only when exactly one workshop matches. With no
-        ' number entered, or with ChAll checked, any other count leaves it empty and the run
-        ' stops below. With a number entered, it keeps the filter text.
+        ' _Where_Kargah becomes a code_kargah only when exactly one workshop matches. Any
+        ' other count leaves it empty and the run stops below.
         If _dt_Kargah_Show.Rows.Count = 1 Then
             _Where_Kargah = Trim(_dt_Kargah_Show.Rows(0).Item(2).ToString)
+        Else
+            _Where_Kargah = ""
         End If
         If _Where_Kargah = "" Then
             If NoeTaki = True Then
@@ -506,6 +507,7 @@ Partial Public Class G_Frm_M_ListBime2
                             Pmsgbox.ShowMessage(1, "برای برخی از پرسنل شماره بیمه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End If
                         If tahiyeNamedy = "" Then tahiyeNamedy = namedeh Else tahiyeNamedy = tahiyeNamedy & " ، " & namedeh
+                        _CONN_Data.Close()
                         Exit Sub
                     End If
 
@@ -524,6 +526,7 @@ Partial Public Class G_Frm_M_ListBime2
                             Pmsgbox.ShowMessage(1, "برای برخی پرسنل دستمزد روزانه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End If
                         If tahiyeNamedy = "" Then tahiyeNamedy = namedeh Else tahiyeNamedy = tahiyeNamedy & " ، " & namedeh
+                        _CONN_Data.Close()
                         Exit Sub
                     End If
                 Else
@@ -532,6 +535,7 @@ Partial Public Class G_Frm_M_ListBime2
                             Pmsgbox.ShowMessage(1, "برای برخی پرسنل دستمزد روزانه ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End If
                         If tahiyeNamedy = "" Then tahiyeNamedy = namedeh Else tahiyeNamedy = tahiyeNamedy & " ، " & namedeh
+                        _CONN_Data.Close()
                         Exit Sub
                     End If
 
@@ -594,6 +598,7 @@ Partial Public Class G_Frm_M_ListBime2
                             Pmsgbox.ShowMessage(1, "برای مزایا دستمزد روزانه انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End If
                         If tahiyeNamedy = "" Then tahiyeNamedy = namedeh Else tahiyeNamedy = tahiyeNamedy & " ، " & namedeh
+                        _CONN_Data.Close()
                         Exit Sub
                     Else
                         _dt_dastdemozd_roz = CType(objDbfunctions.FunQry(" select 0 from p_M_Mohasebe_Hogog", ClsFunction.DataType.DataTable), DataTable)
@@ -742,7 +747,7 @@ Partial Public Class G_Frm_M_ListBime2
                         DataSetBime.Tables("Bime1").Rows(DataSetBime.Tables("Bime1").Rows.Count - 1)("DastmozdeM") = 0
                     End Try
                     Try
-                        SumDastmozeM1 = SumDastmozeM1 + Int(Int(Int(_dt_jammazaya.Rows(0).Item(0).ToString.Trim) / Int(_dt_keradkard_moasser.Rows(0).Item(0).ToString.Trim)) * Int(_dt_keradkard_moasser.Rows(0).Item(0).ToString.Trim)).ToString
+                        If Int(_dt_keradkard_moasser.Rows(0).Item(0).ToString.Trim) <> 0 Then SumDastmozeM1 = SumDastmozeM1 + Int(Int(Int(_dt_jammazaya.Rows(0).Item(0).ToString.Trim) / Int(_dt_keradkard_moasser.Rows(0).Item(0).ToString.Trim)) * Int(_dt_keradkard_moasser.Rows(0).Item(0).ToString.Trim)).ToString
 
                     Catch ex As Exception
 
@@ -833,19 +838,23 @@ Partial Public Class G_Frm_M_ListBime2
                     End If
 
 
-                    ' A failed insert leaves no row for this employee and shows nothing.
+                    ' A failed insert ends the run and records the name as failed.
                     Dim _Icommand_persnel As New OleDbCommand(_queryBime2, _CONN_Data)
                     AddDbfParameters(_Icommand_persnel, _paramsBime2)
                     Try
                         _Icommand_persnel.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        If NoeTaki = True Then
+                            MessageBox.Show(ex.Message.ToString)
+                        End If
+                        If tahiyeNamedy = "" Then tahiyeNamedy = namedeh Else tahiyeNamedy = tahiyeNamedy & " ، " & namedeh
+                        _CONN_Data.Close()
+                        Exit Sub
                     End Try
                 Catch ex As Exception
 
                 End Try
-                ' The count rises even when the row insert failed, since that failure is
-                ' swallowed inside.
+                ' A failed row insert ends the run before the count rises.
                 tedad_karkonan = tedad_karkonan + 1
 
             Catch ex As Exception
