@@ -18,7 +18,7 @@ Partial Public Class G_Frm_M_ListBime2
 
         Try
 
-            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
             If CheckBox1.Checked Then
                 objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow " & _
@@ -572,6 +572,7 @@ Partial Public Class G_Frm_M_ListBime2
                     End Try
 
                 Catch ex As Exception
+                    Throw
                 End Try
 
             Next
@@ -607,7 +608,7 @@ Partial Public Class G_Frm_M_ListBime2
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
