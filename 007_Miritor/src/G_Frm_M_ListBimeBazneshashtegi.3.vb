@@ -48,10 +48,9 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
         End Try
 
         ' The year must have at least four characters, all digits, and OrElse skips the scan when
-        ' it is too short. Char.IsDigit also accepts non-ASCII decimal digits. Val reads those as
-        ' 0, while the sum queries compare t1.Text as typed, so the two agree only for ASCII
-        ' digits.
-        If t1.TextLength < 4 OrElse Not Array.TrueForAll(t1.Text.ToCharArray(), AddressOf Char.IsDigit) Then
+        ' it is too short. Only ASCII digits are accepted, because Val and the sum queries, which
+        ' compare t1.Text as typed, agree only for those.
+        If t1.TextLength < 4 OrElse Not Array.TrueForAll(t1.Text.ToCharArray(), Function(ch) ch >= "0"c AndAlso ch <= "9"c) Then
             Pmsgbox.ShowMessage(1, "لطفا سال مورد نظر را وارد نماييد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -401,6 +400,9 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
             ' ShowDialog returns only after the viewer is closed.
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
         End If
     End Sub
