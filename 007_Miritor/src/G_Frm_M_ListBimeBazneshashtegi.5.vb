@@ -6,6 +6,8 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Dim s1 As Integer = 0
+        Dim ci As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
 
             ShKarkah = ""
@@ -62,9 +64,9 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
             objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow  select olaviat,code_estakhdam, '" & Val(t1.Text) & "' as  sal_jari, '" & Val(c1.SelectedIndex + 1) & "' as  mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe, code_a, code_sh, code_b, code_da, code_dy from  p_M_Mohasebe_Moavage_showFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ," & 0 & "," & Val(t1.Text) & " ," & Val(c1.SelectedIndex + 1) & " ) where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
 
-            Dim ci = System.Threading.Thread.CurrentThread.CurrentCulture
+            ci = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-            Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+            oExcel = New Microsoft.Office.Interop.Excel.Application
             oExcel.Workbooks.Open(set_data.buffer & "\DiskBazneshastegi.xltx")
             oExcel.UserControl = True
 
@@ -292,7 +294,17 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
             oExcel.Rows.AutoFit()
             oExcel.Visible = True
         Catch ex As Exception
-            MessageBox.Show(s1)
+            If oExcel IsNot Nothing Then
+                Try
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+                Catch
+                End Try
+            End If
+            MessageBox.Show(s1 & " : " & ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = ci
         End Try
     End Sub
 
