@@ -135,7 +135,7 @@ Partial Public Class G_Frm_M_ListMaliyat
             Dim dt_raste As New Data.DataTable
             ' Rows are ordered newest first. Only the presence of at least one row is checked
             ' here.
-            dt_raste = objDbfunctions.FunQry("select code_raste,vaziat_moafiat,name_raste from p_ep_maliat_show where code_p='" & Trim(dt_p_karmoz.Rows(i_p_karmoz).Item(0).ToString) & "'   and  tarikh_ejra<='" & t1.Text.Trim & "/" & (c1.SelectedIndex + 1).ToString & "/01'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by  tarikh_ejra  DESC ", ClsFunction.DataType.DataTable)
+            dt_raste = objDbfunctions.FunQry("select code_raste,vaziat_moafiat,name_raste from p_ep_maliat_show where code_p='" & Trim(dt_p_karmoz.Rows(i_p_karmoz).Item(0).ToString) & "'   and  tarikh_ejra<='" & t1.Text.Trim & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "/01'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by  tarikh_ejra  DESC ", ClsFunction.DataType.DataTable)
             If dt_raste.Rows.Count < 1 Then
                 ShowMessage(1, "رسته برخی پرسنل ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -327,7 +327,7 @@ Partial Public Class G_Frm_M_ListMaliyat
         If dt_eydi_maliat.Rows.Count > 0 And CheckBx1.Checked = False Then
             eydee_maliat = Val(dt_eydi_maliat.Rows(0).Item(0).ToString)
         End If
-        dt_jam_mzaya_mashmool_maliat = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where   ((sal_jari='" & t1.Text.Trim & "' and mah_jari<'" & (c1.SelectedIndex + 1).ToString & "'   ) or sal_jari<'" & t1.Text.Trim & "')    and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
+        dt_jam_mzaya_mashmool_maliat = objDbfunctions.FunQry(" select sum(magdar) from      p_M_Mohasebe_HogogShowKoliFuShow     where   ((sal_jari='" & t1.Text.Trim & "' and mah_jari<'" & (c1.SelectedIndex + 1).ToString & "'   ) or sal_jari<'" & t1.Text.Trim & "')    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') ", ClsFunction.DataType.DataTable)
         If dt_jam_mzaya_mashmool_maliat.Rows.Count > 0 Then
             ' Earlier tax adds Eydi tax but no correction.
             mj3 = Val(dt_jam_mzaya_mashmool_maliat.Rows(0).Item(0).ToString) + eydee_maliat
