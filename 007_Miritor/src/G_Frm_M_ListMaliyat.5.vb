@@ -114,14 +114,14 @@ Partial Public Class G_Frm_M_ListMaliyat
             Exit Sub
         End If
         Dim j As Integer
-        ' moaf is set outside the employee loop and never reset inside it. Once one employee's
-        ' previous-month tax is negative, every later employee in the loop also keeps a positive
-        ' previous-month amount in moafiat.
+        ' moaf is declared outside the employee loop and reset at the start of each employee, so
+        ' one employee's negative previous-month tax does not carry over to later employees.
         Dim moaf As Integer = 0
         Dim karanfel As String = ""
         ' Any employee missing a job name, highest degree, tax category or insurance header stops
         ' the whole report. No partial report is shown.
         For j = 0 To dt_kol.Rows.Count - 1
+            moaf = 0
 
             Dim dt_etl_p As DataTable
             Dim sabege_bime_p As String
@@ -186,7 +186,7 @@ Partial Public Class G_Frm_M_ListMaliyat
             Dim dt_rast As New DataTable
             ' The rows are ordered newest first, so row 0 is the tax category in effect on the
             ' first of the chosen month.
-            dt_rast = objDbfunctions.FunQry("select code_raste,vaziat_moafiat,name_raste from p_ep_maliat_show where code_p='" & Trim(dt_kol.Rows(j).Item(0).ToString) & "'   and  tarikh_ejra<='" & t1.Text.Trim & "/" & (c1.SelectedIndex + 1).ToString & "/01'    and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + _
+            dt_rast = objDbfunctions.FunQry("select code_raste,vaziat_moafiat,name_raste from p_ep_maliat_show where code_p='" & Trim(dt_kol.Rows(j).Item(0).ToString) & "'   and  tarikh_ejra<='" & t1.Text.Trim & "/" & (c1.SelectedIndex + 1).ToString("00") & "/01'    and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + _
                                             "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  order by  tarikh_ejra  DESC ", ClsFunction.DataType.DataTable)
             If dt_rast.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "رسته برخی پرسنل ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -256,8 +256,8 @@ Partial Public Class G_Frm_M_ListMaliyat
                     moaf = 1
                 End If
             End If
-            ' A positive previous-month amount is dropped unless moaf has already been set, by
-            ' this or an earlier employee.
+            ' A positive previous-month amount is dropped unless moaf has already been set for
+            ' this employee.
             If moafiat > 0 And moaf = 0 Then
                 moafiat = 0
 
@@ -276,19 +276,18 @@ Partial Public Class G_Frm_M_ListMaliyat
                 mablagh_kol_maliat = mablagh_eydy
             End If
             Dim noe_bime As String = "سایر"
-            If Val(dt_magdar.Rows(0).Item(0).ToString) = 0 Then
+            If Val(dt_p_bime_s.Rows(0).Item("noe_bime").ToString) = 0 Then
                 noe_bime = "تامین اجتماعی"
             End If
-            If Val(dt_magdar.Rows(0).Item(0).ToString) = 1 Then
+            If Val(dt_p_bime_s.Rows(0).Item("noe_bime").ToString) = 1 Then
                 noe_bime = "خدمات درمانی"
             End If
-            If Val(dt_magdar.Rows(0).Item(0).ToString) = 3 Then
+            If Val(dt_p_bime_s.Rows(0).Item("noe_bime").ToString) = 3 Then
                 noe_bime = "بیمه نشده"
             End If
 
-            ' If any lookup used below has no row, Rows(0) throws. That employee's row is then
-            ' left out of the report with no message. The count passed at tadadkarkonan still
-            ' includes them, because it comes from dt_kol.
+            ' If any lookup used below has no row, Rows(0) throws. The report then stops with a
+            ' message naming that employee, so no partial report is shown.
             Try
                 dt1.Rows.Add( _
                 Trim(dt_etl_p.Rows(0).Item("code_mali").ToString), _
@@ -308,7 +307,8 @@ Partial Public Class G_Frm_M_ListMaliyat
                 jam_mashmol_mali, _
                 mablagh_kol_maliat)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, "برای پرسنل " & Trim(dt_kol.Rows(j).Item(0).ToString) & "  اطلاعات پرسنلی بصورت کامل ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         Next
         ' The report is bound to dt1. Its parameters carry the employee count, month name, year,
@@ -323,6 +323,9 @@ Partial Public Class G_Frm_M_ListMaliyat
         rptdoc.SetParameterValue("karkah", dt_etlate_maliyat.Rows(0).Item("famili_sherkat").ToString.Trim + " - " + dt_etlate_maliyat.Rows(0).Item("name_shobe").ToString.Trim)
         Form_gozaresh.CrystalReportViewer1.ReportSource = rptdoc
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rptdoc.Close()
+        rptdoc.Dispose()
 
 
 
