@@ -41,7 +41,7 @@ Public Class G_Frm_M_Mohasebe_moavage
         ' The subquery drops anyone already stored for this employment type, year and month, so
         ' the left list never shows a person who is on the right. s1 and s2 are the search filters
         ' from t3 and t4; each starts with "and".
-        dt_p = objDbfunctions.FunQry(" select code_p,name_k,olaviat,code_estekhdam from personel_motabar_moavage('" + ayan + "','" + amek + "') where code_estekhdam" & "=" & code_estekhdam & s1 & s2 & "and code_p " & " not in   (select code_p from  p_M_Mohasebe_Moavage where code_estekhdam" & "=" & code_estekhdam & " and sal_jari" & "=" & sal & " and mah_jari=" & mah & " ) ", ClsFunction.DataType.DataTable)
+        dt_p = objDbfunctions.FunQry(" select code_p,name_k,olaviat,code_estekhdam from personel_motabar_moavage('" + ayan + "','" + amek + "') where code_estekhdam" & "=" & code_estekhdam & s1 & s2 & "and code_p " & " not in   (select code_p from  p_M_Mohasebe_Moavage where code_estakhdam" & "=" & code_estekhdam & " and sal_jari" & "=" & sal & " and mah_jari=" & mah & " ) ", ClsFunction.DataType.DataTable)
 
     End Function
 
