@@ -343,9 +343,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         ' Stored rows are deleted only when there is something to insert, so an empty result
         ' leaves earlier rows in place.
         If dt.Rows.Count > 0 Then
+            For i = 1 To DataGridView1.Rows.Count - 1
             objDbfunctions.FunQry(" delete from p_M_Mohasebe_Hogog where code_estakhdam=" & Val(Me.code_estakhdam) & _
                                   "    and code_a='" & sql_str(set_data.code_a) & "'  and code_sh='" & sql_str(set_data.code_sh) & "' and code_b='" & sql_str(set_data.code_b) & "' and code_da='" & sql_str(set_data.code_da) & "' and code_dy='" & sql_str(set_data.code_dy) & "'" & _
-                   "  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p = '" & sql_str(Trim(Me.DataGridView1.Rows(1).Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+                   "  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p = '" & sql_str(Trim(Me.DataGridView1.Rows(i).Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+            Next
 
             ' The delete above is a separate statement, so if this copy fails, the deleted rows
             ' stay removed.
@@ -370,7 +372,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         objDbfunctions.FunQry(" ALTER TABLE [dbo].[p_M_Mohasebe_HoGOg_Mohasebe]  ALTER COLUMN [Mohasebe] [nvarchar](3000) NULL ", ClsFunction.DataType.DataTable)
 
         If dt_mo.Rows.Count > 0 Then
-            objDbfunctions.FunQry(" delete from p_M_Mohasebe_Hogog_Mohasebe where code_a='" & sql_str(set_data.code_a) & "'  and code_sh='" & sql_str(set_data.code_sh) & "' and code_b='" & sql_str(set_data.code_b) & "' and code_da='" & sql_str(set_data.code_da) & "' and code_dy='" & sql_str(set_data.code_dy) & "'" & "  and sal_moaser=" & Val(sal) & " and mah_moaser=" & Val(mah) & "  and code_p = '" & sql_str(Trim(Me.DataGridView1.Rows(1).Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+            For i = 1 To DataGridView1.Rows.Count - 1
+            objDbfunctions.FunQry(" delete from p_M_Mohasebe_Hogog_Mohasebe where code_a='" & sql_str(set_data.code_a) & "'  and code_sh='" & sql_str(set_data.code_sh) & "' and code_b='" & sql_str(set_data.code_b) & "' and code_da='" & sql_str(set_data.code_da) & "' and code_dy='" & sql_str(set_data.code_dy) & "'" & "  and sal_moaser=" & Val(sal) & " and mah_moaser=" & Val(mah) & "  and code_p = '" & sql_str(Trim(Me.DataGridView1.Rows(i).Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+            Next
 
             bulk_mo = New SqlBulkCopy(Fensaro.set_data.con)
             Try
