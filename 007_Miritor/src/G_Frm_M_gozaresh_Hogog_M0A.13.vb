@@ -190,7 +190,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                             day_moavagh_text = z_day_moavagh.ToString
                         End If
 
-                        If msg_moavagh = "0" Then
+                        If msg_moavagh = "" Then
                             msg_moavagh = day_moavagh_text
                         Else
                             msg_moavagh = msg_moavagh & vbNewLine & day_moavagh_text
@@ -198,11 +198,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                     Next
                 Else
-                    ' With no extra work types, a single 0 is written for the work section.
+                    ' With no extra work types, nothing goes ahead of the effective-work value, as its label stands alone.
                     Dim text_day_moavagh As String = Nothing
 
-                    text_day_moavagh = "0"
-                    If msg_moavagh = "0" Then
+                    text_day_moavagh = ""
+                    If msg_moavagh = "" Then
                         msg_moavagh = text_day_moavagh
                     Else
                         msg_moavagh = msg_moavagh & vbNewLine & text_day_moavagh
