@@ -199,7 +199,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                             If Sharrouz > 0 And (Ssa3at = 0 And Sdaghighe = 0) Then
                                 SdaghigheTot = Sharrouz.ToString()
                             End If
-                            If s_karkard = "0" Then
+                            If s_karkard = "" Then
                                 s_karkard = SdaghigheTot
                             Else
                                 s_karkard &= vbNewLine & SdaghigheTot
@@ -208,8 +208,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                         Next
                     Else
-                        Dim SdaghigheTot As String = "0"
-                        If s_karkard = "0" Then
+                        Dim SdaghigheTot As String = ""
+                        If s_karkard = "" Then
                             s_karkard = SdaghigheTot
                         Else
                             s_karkard &= vbNewLine & SdaghigheTot
