@@ -194,7 +194,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                         End If
 
-                        If sum_az_iydi = "0" Then
+                        If sum_az_iydi = "" Then
                             sum_az_iydi = line2
                         Else
                             sum_az_iydi = sum_az_iydi + vbCrLf + line2
@@ -202,8 +202,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                     Next
                 Else
-                    Dim line2 As String = "0"
-                    If sum_az_iydi = "0" Then
+                    Dim line2 As String = ""
+                    If sum_az_iydi = "" Then
                         sum_az_iydi = line2
                     Else
                         sum_az_iydi = sum_az_iydi + vbCrLf + line2
