@@ -83,7 +83,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Dim maliat As Double = 0
         Try
             For CodeMeghdar = 2 To Me.DataGridView1.Columns.Count - 1
-                If Me.DataGridView1.Rows(row_count).Cells(CodeMeghdar).Value = Nothing Then
+                If IsDBNull(Me.DataGridView1.Rows(row_count).Cells(CodeMeghdar).Value) OrElse Me.DataGridView1.Rows(row_count).Cells(CodeMeghdar).Value = Nothing Then
                     Me.DataGridView1.Rows(row_count).Cells(CodeMeghdar).Value = 0
                 End If
 
@@ -255,7 +255,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Dim ad_bank As New System.Data.SqlClient.SqlDataAdapter(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh" & _
      " and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh" & _
      " and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p", Fensaro.set_data.con)
-        ad_bank.SelectCommand.Parameters.AddWithValue("@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01")
+        ad_bank.SelectCommand.Parameters.AddWithValue("@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01")
         ad_bank.SelectCommand.Parameters.AddWithValue("@code_p", Trim(Me.DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         ad_bank.SelectCommand.Parameters.AddWithValue("@code_a", If(code_a, ""))
         ad_bank.SelectCommand.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
