@@ -162,6 +162,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
+            R.Close()
+            R.Dispose()
+            Exit Sub
         End Try
 
         Dim t As Integer = 0
@@ -284,7 +288,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Try
             adp_bank.Fill(dt_3)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            R.Close()
+            R.Dispose()
+            Exit Sub
         End Try
         Dim shomare_hesab As String = ""
         If dt_3.Rows.Count > 0 Then
@@ -328,7 +335,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            R.Close()
+            R.Dispose()
         End Try
 
     End Sub
