@@ -78,24 +78,24 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 If dt_kosor_KAVAZEM.Rows.Count > 0 Then
 
                     For j As Integer = 0 To dt_kosor_KAVAZEM.Rows.Count - 1
-                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "روز") <> 0 Then cun_kosor_kar = 0
-                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "مورد") <> 0 Then cun_kosor_kar = 0
+                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "روز") <> 0 Then cun_kosor_kar = cun_kosor_kar + CInt(Val(dt_kosor_KAVAZEM.Rows(j).Item(1).ToString))
+                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "مورد") <> 0 Then cun_kosor_kar = cun_kosor_kar + CInt(Val(dt_kosor_KAVAZEM.Rows(j).Item(1).ToString))
 
-                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "ساعت") <> 0 Then cun_kosor_kar_mostamar = 0
-                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "دقیقه") <> 0 Then cun_kosor_kar_saaat = 0
+                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "ساعت") <> 0 Then cun_kosor_kar_mostamar = cun_kosor_kar_mostamar + CInt(Val(dt_kosor_KAVAZEM.Rows(j).Item(1).ToString))
+                        If InStr(dt_kosor_KAVAZEM.Rows(j).Item(0).ToString, "دقیقه") <> 0 Then cun_kosor_kar_saaat = cun_kosor_kar_saaat + CInt(Val(dt_kosor_KAVAZEM.Rows(j).Item(1).ToString))
                         '-------------------------------------------
                     Next j
                 End If
                 If cun_kosor_kar > 0 And (cun_kosor_kar_mostamar > 0 Or cun_kosor_kar_saaat > 0) Then
-                    noe_kar_mahane = 0
+                    noe_kar_mahane = cun_kosor_kar & " _ " & cun_kosor_kar_mostamar & " : " & cun_kosor_kar_saaat
                     '-------------------------------------------
                 End If
                 If cun_kosor_kar = 0 And (cun_kosor_kar_mostamar > 0 Or cun_kosor_kar_saaat > 0) Then
-                    noe_kar_mahane = 0
+                    noe_kar_mahane = cun_kosor_kar_mostamar & " : " & cun_kosor_kar_saaat
                     '-------------------------------------------
                 End If
                 If cun_kosor_kar > 0 And (cun_kosor_kar_mostamar = 0 And cun_kosor_kar_saaat = 0) Then
-                    noe_kar_mahane = 0
+                    noe_kar_mahane = cun_kosor_kar.ToString
                     '-------------------------------------------
                 End If
                 '-------------------------------------------
