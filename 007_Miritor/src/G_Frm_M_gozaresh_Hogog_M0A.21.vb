@@ -191,7 +191,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                         If tatil > 0 And (marhaleI = 0 And sayer_vaghaye = 0) Then
                             ejbari = tatil.ToString
                         End If
-                        If jam_moavagh = "0" Then
+                        If jam_moavagh = "" Then
                             jam_moavagh = ejbari
 
                         Else
@@ -206,11 +206,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                         jam_moavagh = jam_moavagh & vbCrLf + noik
                     End If
                 End If
-                jam_moavagh = ""
+                If data_karkard_5_6.Rows.Count = 0 Then jam_moavagh = ""
                 For j = 2 To DataGridView1.Columns.Count - 1
                     Dim s As String = ""
                     Try
-                        s = ""
+                        s = Trim(DataGridView1.Rows(i).Cells(j).Value.ToString)
                     Catch ex As Exception
                         s = ""
                     End Try
