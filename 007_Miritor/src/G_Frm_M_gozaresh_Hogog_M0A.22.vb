@@ -126,7 +126,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 Pmsgbox.ShowMessage(1, "آیتم مورد نظر محاسباتی نمی باشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub ToolStripLabel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel2.Click
@@ -156,6 +156,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 If Me.DataGridView1.CurrentCell.RowIndex <> Me.DataGridView1.Rows.Count - 1 Then
 
 
+                    If colC = 0 OrElse colC1 = 0 OrElse Val(Me.DataGridView1.CurrentRow.Cells(colC1).Value.ToString()) = 0 Then
+                        Pmsgbox.ShowMessage(1, "حقوق پایه یا کارکرد موثر پرسنل مورد نظر معتبر نیست", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
+                    End If
                     Dim br As New TarefeKarkonan
                     Dim ojrat As String = Math.Round(Val(Me.DataGridView1.CurrentRow.Cells(colC).Value.ToString()) / Val(Me.DataGridView1.CurrentRow.Cells(colC1).Value.ToString()))
                     br.SetParameterValue("P1", " نام و نام خانوادگی : " & Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString()) & " در ماه : " & Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)) & " سال : " & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & " با اجرت " & ojrat & " ")
@@ -239,6 +243,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = br
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    br.Close()
+                    br.Dispose()
 
                 Else
                     Pmsgbox.ShowMessage(1, "پرسنل مورد نظر انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -248,7 +255,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 Pmsgbox.ShowMessage(1, "پرسنل مورد نظر انتخاب نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
