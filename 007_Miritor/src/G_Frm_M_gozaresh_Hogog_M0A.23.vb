@@ -204,7 +204,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     sum_mazaya = Val(DataGridView1.Rows(row_count).Cells(g).Value.ToString) - sum_moavage_kol - sum_moavage
                     If ezafekari = False Then
                         Dim dtp_aghlam As New DataTable
-                        Dim dtp_maliat As New SqlClient.SqlDataAdapter("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_p=@code_p     and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and sal_jari=" & Val(G_Frm_M_gozaresh_Hogog01a.t1.Text) & " and mah_jari=" & Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1 & "  and name_amalkar=N'مالیات اضافه کاری'   ", Fensaro.set_data.con)
+                        Dim dtp_maliat As New SqlClient.SqlDataAdapter("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_estakhdam=" & Val(G_Frm_M_gozaresh_Hogog01a.te1.Text) & " and code_p=@code_p     and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and sal_jari=" & Val(G_Frm_M_gozaresh_Hogog01a.t1.Text) & " and mah_jari=" & Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1 & "  and name_amalkar=N'مالیات اضافه کاری'   ", Fensaro.set_data.con)
                         dtp_maliat.SelectCommand.Parameters.AddWithValue("@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString) & " ")
                         dtp_maliat.SelectCommand.Parameters.AddWithValue("@code_a", If(code_a, ""))
                         dtp_maliat.SelectCommand.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
