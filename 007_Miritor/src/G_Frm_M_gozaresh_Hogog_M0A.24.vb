@@ -67,6 +67,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
         End If
