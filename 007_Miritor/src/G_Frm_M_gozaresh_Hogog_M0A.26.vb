@@ -168,7 +168,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         da_shomare_hesab.SelectCommand.Parameters.AddWithValue("@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         Try
             da_shomare_hesab.Fill(dt_shomare_hesab)
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            report.Close()
+            report.Dispose()
+            Exit Sub
         End Try
         Dim shomare_hesab As String = ""
         If dt_shomare_hesab.Rows.Count > 0 Then
@@ -195,6 +199,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 report.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            report.Close()
+            report.Dispose()
         End Try
     End Sub
     Private Sub ToolStripLabel4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel4.Click
