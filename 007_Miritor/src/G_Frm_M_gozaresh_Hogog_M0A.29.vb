@@ -73,16 +73,20 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 Else
                     rep_fish.SetParameterValue("Noe", "فیش حقوق ماه")
                 End If
-                ' A viewer failure is swallowed, so the user sees no message and no report.
+                ' A viewer failure is shown to the user as an error message.
                 Try
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rep_fish
                     Form_gozaresh.ShowDialog()
 
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Finally
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    rep_fish.Close()
+                    rep_fish.Dispose()
                 End Try
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
@@ -204,10 +208,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     Form_gozaresh.ShowDialog()
 
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
@@ -235,7 +239,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
