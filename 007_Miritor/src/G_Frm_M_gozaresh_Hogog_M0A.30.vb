@@ -126,7 +126,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         moavage_ba_k = 0
         Dim tedad_jadval As Integer
 
-        ' An exception ends the column scan. The lists keep whatever rows were added before it.
+        ' An exception ends the column scan, and no slip is produced for this row.
         Try
 
             ' Columns 0 and 1 hold code_p and the name. Empty cells are written back to the grid
@@ -207,7 +207,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Rep.Close()
+            Rep.Dispose()
+            Exit Sub
         End Try
         '================tashim ghanatadkhil bad riz mogarin ha
         tedad_jadval = 0
@@ -404,7 +407,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            If noe = "taki" Then Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            Rep.Close()
+            Rep.Dispose()
         End Try
 
     End Sub
