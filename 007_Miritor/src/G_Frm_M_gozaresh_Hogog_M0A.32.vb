@@ -264,6 +264,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         If dt1.Rows.Count > max_j Then
             max_j = dt1.Rows.Count
         End If
+        If dt2.Rows.Count > max_j Then
+            max_j = dt2.Rows.Count
+        End If
         If dt3.Rows.Count > max_j Then
             max_j = dt3.Rows.Count
         End If
