@@ -65,7 +65,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     objReportC.SetParameterValue("Noe", "فیش حقوق ماه")
                 End If
 
-                ' Any error while showing the report ends the print with no message.
+                ' Any error while showing the report ends the print with an error message.
                 Try
 
 
@@ -73,9 +73,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                     Form_gozaresh.ShowDialog()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -96,7 +97,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
