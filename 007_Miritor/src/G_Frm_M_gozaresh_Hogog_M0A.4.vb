@@ -25,8 +25,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 ' A cell holding Nothing in DataGridView2 makes ToString throw here, outside any
                 ' Try, so the error reaches the caller.
                 DataGridView1.Rows.Add(Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(i).Cells(0).Value.ToString), Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(i).Cells(1).Value.ToString))
-                DataGridView1.Rows(i).Cells(0).Tag = 0
-                DataGridView1.Rows(i).Cells(1).Tag = 0
+                DataGridView1.Rows(i + 1).Cells(0).Tag = 0
+                DataGridView1.Rows(i + 1).Cells(1).Tag = 0
             Next
 
 
