@@ -226,8 +226,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             str_code_p_esterdad = Trim(F_Frm_Ev_Etelaate_Mahane2.t6.Text)
 
         End If
-        ' Non-numeric codes are dropped here. If none remain, the IN list is just "()".
+        ' Non-numeric codes are dropped here. If none remain, the IN list is "(NULL)" and matches no loan.
         str_code_p_esterdad = CodeListSql(str_code_p_esterdad)
+        If str_code_p_esterdad = "()" Then str_code_p_esterdad = "(NULL)"
 
         ' Only loans with geyre_faal other than '1' get a column. Their first instalment must fall
         ' in an earlier year, or in the same year at or before the report month. The month is
