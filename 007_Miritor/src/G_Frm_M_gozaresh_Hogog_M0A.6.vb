@@ -36,11 +36,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Dim name_karkard, dt, dt3, dt4 As New DataTable
         Dim objDbfunctions As calriro.ClsFunction = calriro.modPublic.objDbfunctions
 
-        dt4 = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(code_estakhdam) & "'" & _
+        dt4 = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(code_estakdam) & "'" & _
                                     "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' " & _
-                                    " and mah=" & Val(mah) & " and salmali in (select code from p_sal_mali where  shoro>='" & Trim(sal) & "/" & set_mah(mah) & "/01'" & _
+                                    " and mah=" & Val(mah) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(sal) & "/" & set_mah(mah) & "/01'" & _
                                     "       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & _
-                                    "  and  payan<='" & Trim(sal) & "/" & set_mah(mah) & "/01' )", ClsFunction.DataType.DataTable)
+                                    "  and  payan>='" & Trim(sal) & "/" & set_mah(mah) & "/01' )", ClsFunction.DataType.DataTable)
 
 
         If dt4.Rows.Count > 0 Then
@@ -256,8 +256,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 If dt4.Rows.Count > 0 Then
                     gaybat = Val(dt4.Rows(0).Item(2).ToString) - karkard_moaser
                 End If
-                DataGridView1.Rows(1).Cells(column_karkard_moaser).Value = karkard_moaser
-                DataGridView1.Rows(1).Cells(column_karkard_moaser).Tag = " + " & Join(khososiyat, "")
+                DataGridView1.Rows(rows).Cells(column_karkard_moaser).Value = karkard_moaser
+                DataGridView1.Rows(rows).Cells(column_karkard_moaser).Tag = " + " & Join(khososiyat, "")
 
 
                 list = New ListBox
@@ -316,7 +316,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 End If
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
 
