@@ -559,7 +559,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                     If dt_prt.Rows.Count > 0 Then
                                         mysplit(i) = Val(dt_prt.Rows(0).Item(0).ToString)
                                     Else
-                                        dt_prt = objDbfunctions.FunQry(" select TedadFarzand from p_ep_bime_Ejtemai as a  where code_p=N'" & Trim(DataGridView1.Rows(rows).Cells(1).Value.ToString) & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    and  a.tarikh_ejra <= '" & sal.ToString & "/" & set_mah(mah) & "/01' and  a.tarikh_ejra in (select max(tarikh_ejra) from p_ep_bime_Ejtemai as b where a.code_p=b.code_p    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  b.tarikh_ejra <= '" & sal.ToString & "/" & set_mah(mah) & "/01')", ClsFunction.DataType.DataTable)
+                                        dt_prt = objDbfunctions.FunQry(" select TedadFarzand from p_ep_bime_Ejtemai as a  where code_p=N'" & Trim(DataGridView1.Rows(rows).Cells(0).Value.ToString) & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    and  a.tarikh_ejra <= '" & sal.ToString & "/" & set_mah(mah) & "/01' and  a.tarikh_ejra in (select max(tarikh_ejra) from p_ep_bime_Ejtemai as b where a.code_p=b.code_p    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  b.tarikh_ejra <= '" & sal.ToString & "/" & set_mah(mah) & "/01')", ClsFunction.DataType.DataTable)
                                         If dt_prt.Rows.Count > 0 Then
                                             mysplit(i) = Val(dt_prt.Rows(0).Item(0).ToString)
                                         Else
@@ -650,7 +650,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                             mablagh_mahesabati = 30
                                         End If
                                         If Val(mah) = 12 Then
-                                            mablagh_mahesabati = 29
+                                            If IsDate(shamsi_to_miliadi.tabdil(sal.ToString & "/" & set_mah(mah) & "/30")) = True Then
+                                                mablagh_mahesabati = 30
+                                            Else
+                                                mablagh_mahesabati = 29
+                                            End If
                                         End If
 
                                     End If
@@ -1176,6 +1180,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
                 Catch ex As Exception
 
+                    MessageBox.Show(Trim(DataGridView1.Columns(column).HeaderText) & ": " & ex.Message)
                 End Try
         End Select
 
