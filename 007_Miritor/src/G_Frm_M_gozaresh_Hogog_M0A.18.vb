@@ -275,7 +275,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         R.SetParameterValue("mablag_pardakhty", mablag_pardakhty)
 
         Dim dt_3 As DataTable
-        Dim tarikh_mah As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01"
+        Dim tarikh_mah As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01"
         Dim adp_bank As New SqlDataAdapter(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p", set_data.con)
         adp_bank.SelectCommand.Parameters.AddWithValue("@tarikh", tarikh_mah)
         adp_bank.SelectCommand.Parameters.AddWithValue("@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
