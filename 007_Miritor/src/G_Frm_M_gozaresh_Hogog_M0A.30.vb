@@ -353,9 +353,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Rep.SetParameterValue("mablag_pardakhty", bar_asas_moktasab)
         ' This picks the personal account with the latest effective date on or before that day.
         Dim da_bank As New SqlDataAdapter(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh_ejra  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh_ejra and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p", Fensaro.set_data.con)
-        ' The date is the first day of the selected month, with no zero padding. For example,
-        ' "1402" with index 2 gives "1402/3/01".
-        da_bank.SelectCommand.Parameters.AddWithValue("@tarikh_ejra", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01")
+        ' The date is the first day of the selected month, padded to two digits. For example,
+        ' "1402" with index 2 gives "1402/03/01".
+        da_bank.SelectCommand.Parameters.AddWithValue("@tarikh_ejra", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01")
         da_bank.SelectCommand.Parameters.AddWithValue("@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         AddCodeParameters(da_bank.SelectCommand)
         dtkarmozd = New DataTable
