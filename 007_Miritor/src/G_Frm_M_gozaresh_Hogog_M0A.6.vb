@@ -21,6 +21,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         End If
         If Val(mah) > 11 Then
             roz = 29
+            If IsDate(shamsi_to_miliadi.tabdil(Trim(sal) & "/12/30")) = True Then roz = 30
         End If
         Return roz
     End Function
