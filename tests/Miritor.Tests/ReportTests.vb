@@ -29,4 +29,37 @@ Partial Public Class PayrollTests
         Assert.Equal({CDbl(paid.Tax)}, rows.Where(Function(r) r("name_kosorat").ToString().Trim() = "مالیات").Select(Function(r) Val(r("magdar_kosorat") & "")).ToArray())
         Assert.All(rows, Sub(r) Assert.Equal(CDbl(paid.Pay - paid.Tax), Val(r("jam_kol") & "")))
     End Sub
+
+    ' "چاپ لیست حقوق و مزایا ▸ فرمت1" on a council's monthly salary list: the person's work
+    ' figures stand one a line beside the work captions, the last caption (کارکرد موثر) beside
+    ' the effective work the list shows for them.
+    <Fact>
+    Public Sub SalaryListPrintPutsEffectiveWorkBesideItsCaption()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim effective As Double, work As String = Nothing, captions As String = Nothing
+        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
+        Payroll(SalaryList(paid, Sub(list)
+                                     Field(Of ComboBox)(list, "C2").SelectedIndex = 0
+                                     Click(list, "ToolStripButton3")
+                                 End Sub),
+                Window(Of G_Frm_M_gozaresh_Hogog_M0A)(Sub(f)
+                                                          Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                          Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) Trim(r.Cells(0).Value & "") = paid.Code)
+                                                          effective = Val(row.Cells(grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText.Trim() = "کارکرد موثر").Index).Value & "")
+                                                          Click(f, "فرمت1ToolStripMenuItem")
+                                                      End Sub),
+                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                                .Act = Sub()
+                                           Dim pages = viewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+                                           Dim list As DataTable = pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(t) t.TableName = "hogog")
+                                           work = list.Rows.Cast(Of DataRow)().Single(Function(r) r("code_p").ToString().Trim() = paid.Code)("karkard").ToString()
+                                           captions = viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "karkard").SubItems(1).Text
+                                           Front().Close()
+                                       End Sub},
+                Window(Of G_Frm_M_gozaresh_Hogog_M0A)(Sub(f) f.Close()),
+                Window(Of G_Frm_M_gozaresh_Hogog01a)(Sub(list) list.Close()))
+        Dim lines As String() = work.Split({vbNewLine}, StringSplitOptions.None)
+        Assert.Equal(captions.Split({vbNewLine}, StringSplitOptions.None).Length, lines.Length)
+        Assert.Equal(effective, Val(lines.Last().Replace(",", "")))
+    End Sub
 End Class
