@@ -225,9 +225,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
         Dim dt_bank As New DataTable
         ' Takes the account whose tarikh_ejra is the latest one on or before the first of the
-        ' chosen month, for example "1402/7/01" for month 7. If nothing is found, the account text
+        ' chosen month, for example "1402/07/01" for month 7. If nothing is found, the account text
         ' stays empty.
-        dt_bank = objDbfunctions.FunQry(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<='" & sql_str(Trim(G_Frm_M_gozaresh_Hogog3.t1.Text)) & "/" & (Val(G_Frm_M_gozaresh_Hogog3.c1.SelectedIndex) + 1).ToString & "/01' and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<='" & sql_str(Trim(G_Frm_M_gozaresh_Hogog3.t1.Text)) & "/" & (Val(G_Frm_M_gozaresh_Hogog3.c1.SelectedIndex) + 1).ToString & "/01' and code_p=N'" & sql_str(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "')and code_p=N'" & sql_str(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "'  and code_a='" & sql_str(code_a) & "'  and code_sh='" & sql_str(code_sh) & "' and code_b='" & sql_str(code_b) & "' and code_da='" & sql_str(code_da) & "' and code_dy='" & sql_str(code_dy) & "'  ", ClsFunction.DataType.DataTable)
+        dt_bank = objDbfunctions.FunQry(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<='" & sql_str(Trim(G_Frm_M_gozaresh_Hogog3.t1.Text)) & "/" & (Val(G_Frm_M_gozaresh_Hogog3.c1.SelectedIndex) + 1).ToString("00") & "/01' and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<='" & sql_str(Trim(G_Frm_M_gozaresh_Hogog3.t1.Text)) & "/" & (Val(G_Frm_M_gozaresh_Hogog3.c1.SelectedIndex) + 1).ToString("00") & "/01' and code_p=N'" & sql_str(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "')and code_p=N'" & sql_str(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "'  and code_a='" & sql_str(code_a) & "'  and code_sh='" & sql_str(code_sh) & "' and code_b='" & sql_str(code_b) & "' and code_da='" & sql_str(code_da) & "' and code_dy='" & sql_str(code_dy) & "'  ", ClsFunction.DataType.DataTable)
 
         Dim shomare_hesab As String = ""
         If dt_bank.Rows.Count > 0 Then
