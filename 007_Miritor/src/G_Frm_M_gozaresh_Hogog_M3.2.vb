@@ -225,8 +225,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 For I As Integer = 0 To Miritor.G_Frm_M_gozaresh_Hogog3.DataGridView2.Rows.Count - 1
                     Me.DataGridView1.Rows.Add(Trim(Miritor.G_Frm_M_gozaresh_Hogog3.DataGridView2.Rows(I).Cells(0).Value.ToString), Trim(Miritor.G_Frm_M_gozaresh_Hogog3.DataGridView2.Rows(I).Cells(1).Value.ToString))
-                    Me.DataGridView1.Rows(I).Cells(0).Tag = 0
-                    Me.DataGridView1.Rows(I).Cells(1).Tag = 0
+                    Me.DataGridView1.Rows(I + 1).Cells(0).Tag = 0
+                    Me.DataGridView1.Rows(I + 1).Cells(1).Tag = 0
                 Next
                 Me.DataGridView1.Rows.Add("جمع", "")
                 Call lode()
