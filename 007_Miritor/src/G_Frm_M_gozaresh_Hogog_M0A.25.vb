@@ -256,7 +256,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            rep.Close()
+            rep.Dispose()
         End Try
 
     End Sub
