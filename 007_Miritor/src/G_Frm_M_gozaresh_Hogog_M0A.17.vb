@@ -309,7 +309,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 rep_hogog.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-            Exit Sub
+            MsgBox(ex.Message)
+        Finally
+            rep_hogog.Close()
+            rep_hogog.Dispose()
         End Try
     End Sub
 
