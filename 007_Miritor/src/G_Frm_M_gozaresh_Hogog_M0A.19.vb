@@ -279,6 +279,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Else
             rpt.PrintToPrinter(1, False, 1, 1000)
         End If
+        rpt.Close()
+        rpt.Dispose()
         '------------------------------------------------------------------------------
     End Sub
 
