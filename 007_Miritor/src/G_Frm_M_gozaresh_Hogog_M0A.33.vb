@@ -74,6 +74,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     Form_gozaresh.ShowDialog()
                 Catch ex As Exception
                     Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Finally
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    objReportC.Close()
+                    objReportC.Dispose()
                 End Try
             Catch ex As Exception
                 Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
