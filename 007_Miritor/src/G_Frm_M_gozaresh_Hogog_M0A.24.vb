@@ -63,6 +63,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     Form_gozaresh.CrystalReportViewer1.ReportSource = r
                     Form_gozaresh.ShowDialog()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                Finally
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    r.Close()
+                    r.Dispose()
                 End Try
 
 
