@@ -164,8 +164,8 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                 Else
                     Dim nazar As String
-                    nazar = "0"
-                    If h_mashmol_ezafeKari = "0" Then
+                    nazar = ""
+                    If h_mashmol_ezafeKari = "" Then
                         h_mashmol_ezafeKari = nazar
                     Else
                         h_mashmol_ezafeKari = h_mashmol_ezafeKari & vbNewLine & nazar
