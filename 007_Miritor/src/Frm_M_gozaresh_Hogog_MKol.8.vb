@@ -282,10 +282,10 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         RptFish.SetParameterValue("mablag_pardakhty", mablagh_pardakhty)
 
         ' Takes the account number with the latest tarikh_ejra on or before the first day of the
-        ' selected month. The month in @tarikh is not zero-padded, so month 3 ends in "/3/01", and
-        ' it is compared with tarikh_ejra directly.
+        ' selected month. The month in @tarikh is zero-padded, so month 3 ends in "/03/01", and it
+        ' is compared with tarikh_ejra directly.
         Dim dt1 As DataTable = FishQryTable(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p", _
-            New SqlClient.SqlParameter("@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)).ToString & "/01"), _
+            New SqlClient.SqlParameter("@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)).ToString("00") & "/01"), _
             New SqlClient.SqlParameter("@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)))
         Dim shomare_hesab As String = ""
         If dt1.Rows.Count > 0 Then
