@@ -141,7 +141,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             kolhogoghHame = Math.Max(12, Math.Max(dtsum_moavage.Rows.Count, DT_FISH_khales.Rows.Count))
         End If
         Dim dt1 As New DataTable
-        Dim tarikh_hesab As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01"
+        Dim tarikh_hesab As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01"
         Dim Da_bank As New SqlDataAdapter(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh_ejra  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh_ejra and code_p=N'" & Replace(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  )and code_p=N'" & Replace(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString), "'", "''") & "'", Fensaro.set_data.con)
         Da_bank.SelectCommand.Parameters.Add("@tarikh_ejra", SqlDbType.VarChar).Value = tarikh_hesab
         Da_bank.Fill(dt1)
