@@ -598,6 +598,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         re.SetParameterValue("Noe", "لیست جمع حقوق و مزایا ماه")
         Form_gozaresh.CrystalReportViewer1.ReportSource = re
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        re.Close()
+        re.Dispose()
 
     End Sub
 
