@@ -570,6 +570,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         ' The viewer is shown modally, so this method returns only after it is closed.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
     End Sub
 
     Private Function GetAmzakonadegan(ByVal sql As String, ByVal tarikh As String) As DataTable
