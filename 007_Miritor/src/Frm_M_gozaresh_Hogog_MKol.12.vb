@@ -545,6 +545,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
 
 
     End Sub
