@@ -304,6 +304,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            rep_fsh.Close()
+            rep_fsh.Dispose()
         End Try
     End Sub
 
