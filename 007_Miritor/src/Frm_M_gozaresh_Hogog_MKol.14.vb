@@ -78,6 +78,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
                         ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Finally
+                        rep.Close()
+                        rep.Dispose()
                     End Try
                 Catch ex As Exception
                     ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
