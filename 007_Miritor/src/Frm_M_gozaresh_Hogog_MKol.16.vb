@@ -101,6 +101,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
                         Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Finally
+                        backup.Close()
+                        backup.Dispose()
                     End Try
 
                 Catch ex As Exception
@@ -217,6 +220,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
 
+                    Finally
+                        backup.Close()
+                        backup.Dispose()
                     End Try
 
                 Catch ex As Exception
