@@ -128,7 +128,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         Try
             Call print2()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -219,7 +219,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         Form_gozaresh.CrystalReportViewer1.ReportSource = backup
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Finally
                         backup.Close()
                         backup.Dispose()
