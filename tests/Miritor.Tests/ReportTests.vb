@@ -62,4 +62,39 @@ Partial Public Class PayrollTests
         Assert.Equal(captions.Split({vbNewLine}, StringSplitOptions.None).Length, lines.Length)
         Assert.Equal(effective, Val(lines.Last().Replace(",", "")))
     End Sub
+
+    ' "چاپ لیست ▸ فرمت1" on the overall payroll list prints each person's work values one a line
+    ' beside the work labels: as many values as labels, the effective work time beside its own.
+    <Fact>
+    Public Sub PayrollListPrintsEachWorkValueBesideItsLabel()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim worked As Double
+        Dim labels As String = Nothing, values As String = Nothing
+        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
+        Payroll(SalaryList(paid, Sub(list)
+                                     Field(Of ComboBox)(list, "C2").SelectedIndex = 1
+                                     Click(list, "ToolStripButton3")
+                                 End Sub),
+                Window(Of Frm_M_gozaresh_Hogog_MKol)(Sub(f)
+                                                         Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                         Dim column As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText.Trim() = "کارکرد موثر")
+                                                         worked = Val(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) Trim(r.Cells(0).Value & "") = paid.Code).Cells(column.Index).Value & "")
+                                                         Click(f, "فرمت1ToolStripMenuItem")
+                                                     End Sub),
+                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                                .Act = Sub()
+                                           labels = viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "karkard").SubItems(1).Text
+                                           Dim pages = viewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+                                           Dim list As DataTable = pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(x) x.TableName = "hogog")
+                                           values = list.Rows.Cast(Of DataRow)().Single(Function(r) r("code_p").ToString().Trim() = paid.Code)("karkard").ToString()
+                                           Front().Close()
+                                       End Sub},
+                Window(Of Frm_M_gozaresh_Hogog_MKol)(Sub(f) f.Close()),
+                Window(Of G_Frm_M_gozaresh_Hogog01a)(Sub(list) list.Close()))
+        Dim names() As String = labels.Split({vbCrLf}, StringSplitOptions.None)
+        Dim lines() As String = values.Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal(names.Length, lines.Length)
+        Assert.Equal(30.0, worked)
+        Assert.Equal(worked, Val(lines(Array.IndexOf(names, "کارکرد موثر"))))
+    End Sub
 End Class
