@@ -500,9 +500,9 @@ Public Class G_Frm_M_ListBankMelli1Asli
             dtm.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             dtm.SetParameterValue("codeshobe", CodeShobe)
             dtm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0)("name_shobe").ToString))
-            ' The report's file name ends in the ClsFunction.set_mah month text, not the stage
-            ' code used when the file is renamed.
-            dtm.SetParameterValue("namefile", CodeSazman & CodeShobe & "." & ClsFunction.set_mah(c1.SelectedIndex + 1).ToString)
+            ' The written file's name, its codes padded as the disk button pads them.
+            Dim CodeSazmanFile As String = If(CodeSazman.Length > 4, CodeSazman.PadLeft(6, "0"c), CodeSazman.PadLeft(4, "0"c))
+            dtm.SetParameterValue("namefile", CodeSazmanFile & CodeShobe.PadLeft(4, "0"c) & "." & CodeMarhale.PadLeft(If(CodeSazmanFile.Length > 4, 6, 4), "0"c))
             Form_gozaresh.CrystalReportViewer1.ReportSource = dtm
             Form_gozaresh.ShowDialog()
 
