@@ -333,7 +333,7 @@ Partial Class G_Frm_M_ListBankMelli1Asli
         '
         Me.TdateVariz.Border.Class = "TextBoxBorder"
         Me.TdateVariz.Location = New System.Drawing.Point(161, 33)
-        Me.TdateVariz.MaxLength = 4
+        Me.TdateVariz.MaxLength = 32767
         Me.TdateVariz.Name = "TdateVariz"
         Me.TdateVariz.NoeEjbariAll = fensaro.NoeEjbariAll.None
         Me.TdateVariz.ShortcutsEnabled = False
