@@ -154,10 +154,10 @@ Partial Public Class G_Frm_M_ListBime2
         set_data.setSalmali(DateSalentekhabi)
 
         Try
-            ' The summary table is emptied and then refilled for the current administration. Any
+            ' The summary table's rows of the current administration are emptied and refilled. Any
             ' error in either statement is swallowed, so the screen carries on whether or not the
             ' rebuild finished.
-            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
             ' The month argument is the combo index plus one, so index 0 gives month 1. The year
             ' comes from t1 through Val, so a blank year is passed as 0.
             objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow  select olaviat,code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe, code_a, code_sh, code_b, code_da, code_dy from  p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ," & (0) & "," & Val(t1.Text) & " ," & (Val(c1.SelectedIndex + 1)) & " ) where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
