@@ -14,9 +14,9 @@ Partial Public Class G_Frm_M_ListBime2
         Dim _Q_Delete As String
         Dim _Where_Kargah As String
         Dim _dt_Kargah_Show As DataTable
-        ' The delete has no WHERE, so the staging table holds only this run's rows. Every
+        ' The delete takes this unit's rows, so for it the staging table holds only this run's rows. Every
         ' later sum reads from it, so it must be refilled before those queries run.
-        _Q_Delete = " delete  from p_M_Mohasebe_HogogShowKoliFuShow "
+        _Q_Delete = " delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
         Try
             objDbfunctions.FunQry(_Q_Delete, ClsFunction.DataType.DataTable)
             ' CheckBox1 takes priority over CheckBox2. A failed insert is swallowed and leaves
