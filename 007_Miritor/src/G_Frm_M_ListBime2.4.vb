@@ -27,8 +27,8 @@ Partial Public Class G_Frm_M_ListBime2
             noe_es = " and  code_estakhdam='" & Val(te1.Text) & "'   "
         End If
 
-        ' Emptied first so the table holds only this run's rows.
-        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        ' This unit's rows are emptied first so the table holds only this run's rows for it.
+        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         ' CheckBox1 wins over CheckBox2. CheckBox2 sums magdar per group and stamps olaviat 1 with
         ' the chosen year and month.
         If CheckBox1.Checked Then
@@ -68,7 +68,7 @@ Partial Public Class G_Frm_M_ListBime2
         ' The table is refilled with no employment filter, whichever source was chosen above. An
         ' error here does not change the reported result.
         Try
-            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow  select olaviat,code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe, code_a, code_sh, code_b, code_da, code_dy from " & _
                                " p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ," & 0 & "," & Val(t1.Text) & " ," & Val(c1.SelectedIndex + 1) & " ) where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         Catch ex As Exception
