@@ -55,7 +55,7 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
             Exit Sub
         End If
 
-        Call objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        Call objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         ' The month is SelectedIndex + 1, so index 0 is month 1. With nothing selected the month
         ' is 0, no row matches and every total below ends at 0.
         objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow  select olaviat,code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe, code_a, code_sh, code_b, code_da, code_dy from  p_M_Mohasebe_Hogog where sal_jari=" & Val(t1.Text) & " and mah_jari=" & Val(c1.SelectedIndex + 1) & "  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -222,8 +222,8 @@ Partial Public Class G_Frm_M_ListBimeBazneshashtegi
             End If
 
             ' Order matters here: all first-pass sums and the headcount are read before this
-            ' delete, which again clears the whole table.
-            Call objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+            ' delete, which again clears this unit's rows.
+            Call objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
 
             ' The function's rows are stamped with the chosen year and month as constants, so the
             ' same sal_jari and mah_jari filters in the second pass match every row it returns.
