@@ -419,17 +419,12 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             Dim codesazman As String = Trim(DtShobe.Rows(0).Item("CodeSazman").ToString)
             Dim codemarhale As String = Trim(TCodeMarhale.Text)
             Dim codeshobe As String = Trim(DtShobe.Rows(0).Item("shomare_shobe").ToString)
-            Dim datareport As New DataTable
-            datareport = objDbfunctions.FunQry(" select sum(mabalg_joze) from p_As_Pardakht_alalhasab_show " & _
-" where   p_As_Pardakht_alalhasab_show.salmali='" & SqlText(set_data.id_salmali) & "' and  p_As_Pardakht_alalhasab_show.code='" & SqlText(M_Frm_As_Pardakht_alalhasab.t1.Text.Trim) & "'" & _
-" and  sal='" & SqlText(t1.Text.Trim) & "' and mah='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "' " & _
-"     and code_a='" & SqlText(set_data.code_a) & "'" & _
-" and code_sh='" & SqlText(set_data.code_sh) & "'" & _
-" and code_b='" & SqlText(set_data.code_b) & "'" & _
-" and code_da='" & SqlText(set_data.code_da) & "'" & _
-" and code_dy='" & SqlText(set_data.code_dy) & "'" & _
-"   " & addpersonel, ClsFunction.DataType.DataTable)
-            Dim mabadadi As String = Trim(Math.Round(datareport.Rows(0).Item(0)).ToString)
+            ' The amount is the sum of the lines the disk holds, each rounded as its line is.
+            Dim jamMablag As Decimal = 0
+            For Each r As DataRow In dt.Rows
+                jamMablag = jamMablag + Math.Round(CDec(r.Item("mabalg_joze")))
+            Next
+            Dim mabadadi As String = Trim(jamMablag.ToString)
             If Len(mabadadi.Trim) < 15 Then
                 For t As Integer = 1 To 15 - Len(mabadadi.Trim)
                     mabadadi = "0" & mabadadi
@@ -450,11 +445,11 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             myReport.SetParameterValue("codesazman", codesazman)
             myReport.SetParameterValue("codemarhale", codemarhale)
             myReport.SetParameterValue("dateVariz", TdateVariz.Text.Trim)
-            myReport.SetParameterValue("mabadadi", Val(datareport.Rows(0).Item(0).ToString))
+            myReport.SetParameterValue("mabadadi", jamMablag)
             myReport.SetParameterValue("tadad", dt.Rows.Count.ToString)
             ' tabdel_harf reads the amount from G_Frm_M_ListMaliyat.TextBox5, so that box must be
             ' set before the call.
-            G_Frm_M_ListMaliyat.TextBox5.Text = Val(datareport.Rows(0).Item(0).ToString)
+            G_Frm_M_ListMaliyat.TextBox5.Text = jamMablag
             myReport.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             myReport.SetParameterValue("codeshobe", codeshobe)
 
