@@ -464,16 +464,15 @@ Public Class G_Frm_M_ListBankMelli1Asli
 
             '<<<<<<<<<<<<<<<<<<<<<<<<<< پرینت بانک ملی >>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>
 
-            Dim DtMeliYane As New DataTable
-            If CheckBox1.Checked = False Then
-                DtMeliYane = objDbfunctions.FunQry(" select sum(magdar) from p_As_Pardakht_Hogog_Mohasebe  where    p_As_Pardakht_Hogog_Mohasebe.salmali='" & set_data.id_salmali & "' and  p_As_Pardakht_Hogog_Mohasebe.code='" & QuoteSql(M_Frm_As_Pardakht_Hogog1A.t1.Text.Trim) & "' and  sal_jari='" & QuoteSql(t1.Text.Trim) & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'         and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   " & strok & "", ClsFunction.DataType.DataTable)
-            Else
-                DtMeliYane = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  name_amalkar like N'%پايان كار%' and   sal_jari='" & QuoteSql(t1.Text.Trim) & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'         and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & strok & "", ClsFunction.DataType.DataTable)
-            End If
+            ' The amount is the sum of the lines the disk holds, each rounded as its line is.
+            Dim jamKol As Decimal = 0
+            For Each r As DataRow In Dtvm.Rows
+                jamKol += Math.Round(Convert.ToDecimal(r("magdar")))
+            Next
 
             ' This padding and count are computed but not passed to the report. The report
-            ' receives the raw sum and the row count.
-            Dim StrMablagandehaz As String = Trim(Math.Round(DtMeliYane.Rows(0)(0)).ToString)
+            ' receives the sum and the row count.
+            Dim StrMablagandehaz As String = Trim(jamKol.ToString)
             If Len(StrMablagandehaz.Trim) < 15 Then
                 For i = 1 To 15 - Len(StrMablagandehaz.Trim)
                     StrMablagandehaz = "0" + StrMablagandehaz
@@ -492,11 +491,11 @@ Public Class G_Frm_M_ListBankMelli1Asli
             dtm.SetParameterValue("codesazman", CodeSazman)
             dtm.SetParameterValue("codemarhale", CodeMarhale)
             dtm.SetParameterValue("dateVariz", TdateVariz.Text.Trim)
-            dtm.SetParameterValue("mabadadi", Val(DtMeliYane.Rows(0)(0).ToString))
+            dtm.SetParameterValue("mabadadi", jamKol)
             dtm.SetParameterValue("tadad", Dtvm.Rows.Count.ToString)
             ' The amount-in-words helper reads TextBox5 on the other form, so the textbox must be
             ' set before tabdel_harf is called.
-            G_Frm_M_ListMaliyat.TextBox5.Text = Val(DtMeliYane.Rows(0)(0).ToString)
+            G_Frm_M_ListMaliyat.TextBox5.Text = jamKol
             dtm.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             dtm.SetParameterValue("codeshobe", CodeShobe)
             dtm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0)("name_shobe").ToString))
