@@ -419,20 +419,9 @@ Public Class G_Frm_M_ListBankMelli2Asli
             Dim shomare_shobe As String = Trim(DtShobe.Rows(0).Item("shomare_shobe").ToString)
 
 
-            Dim dt2 As New DataTable
-            If CheckBox1.Checked = False Then
-
-                dt2 = objDbfunctions.FunQry(" select sum(magdar) from p_As_Pardakht_HogogMazya_Mohasebe  where   " & _
-                                            " p_As_Pardakht_HogogMazya_Mohasebe.salmali='" & set_data.id_salmali & "' and  p_As_Pardakht_HogogMazya_Mohasebe.code='" & M_Frm_As_Pardakht_Hogog1.t1.Text.Trim & "' and  sal_jari='" & t1.Text.Trim() & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'    " & _
-                                            "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   " & ghamsalmali, ClsFunction.DataType.DataTable)
-
-            Else
-
-                dt2 = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  name_amalkar like N'%پايان كار%' and   sal_jari='" & t1.Text.Trim() & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString & "'    " & _
-                                            "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    " & ghamsalmali, ClsFunction.DataType.DataTable)
-
-            End If
-            Dim jam As String = Trim(Math.Round(dt2.Rows(0)(0)).ToString)
+            ' The amount is the sum of the lines the disk holds.
+            Dim jamMablag As Decimal = Math.Round(dt.Compute("Sum(magdar)", ""))
+            Dim jam As String = Trim(jamMablag.ToString)
 
             If Len(jam.Trim) < 15 Then
                 For i As Integer = 1 To 15 - Len(jam.Trim)
@@ -454,9 +443,9 @@ Public Class G_Frm_M_ListBankMelli2Asli
             frm.SetParameterValue("codesazman", SarparastiCode)
             frm.SetParameterValue("codemarhale", CodeMarhale)
             frm.SetParameterValue("dateVariz", TdateVariz.Text.Trim())
-            frm.SetParameterValue("mabadadi", Val(dt2.Rows(0)(0).ToString))
+            frm.SetParameterValue("mabadadi", jamMablag)
             frm.SetParameterValue("tadad", dt.Rows.Count.ToString)
-            G_Frm_M_ListMaliyat.TextBox5.Text = Val(dt2.Rows(0)(0).ToString)
+            G_Frm_M_ListMaliyat.TextBox5.Text = jamMablag
             frm.SetParameterValue("mabhorofi", G_Frm_M_ListMaliyat.tabdel_harf())
             frm.SetParameterValue("codeshobe", shomare_shobe)
             frm.SetParameterValue("nameshobe", Trim(DtShobe.Rows(0).Item("name_shobe").ToString))
