@@ -283,9 +283,15 @@ out:
         Try
             setNoeNarmafzar()
             F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi.ShowDialog()
-            F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi.Dispose()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", _
+               MessageBoxButtons.OK, _
+             MessageBoxIcon.Error, _
+             MessageBoxDefaultButton.Button1, _
+             MessageBoxOptions.RightAlign, _
+             MsgBoxStyle.OkOnly)
+        Finally
+            If F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi IsNot Nothing Then F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi.Dispose()
         End Try
 
     End Sub
