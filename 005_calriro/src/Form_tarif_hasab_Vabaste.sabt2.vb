@@ -193,12 +193,12 @@ Partial Public Class Form_tarif_hasab_Vabaste
                         End If
                         If TabControl1.SelectedTab.Name = "TabItem4" Then
                             dd1 = "ertabat_zirgroh_vabaste"
-                            w1 = "  and ertabat_zirgroh_vabaste ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  "
+                            w1 = "  and code_zirgroh ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  "
                             v1 = Trim(TextBoxX8.Text & code_m.ToString & code_m1.ToString & TextBox1.Text)
                         End If
                         If TabControl1.SelectedTab.Name = "TabItem5" Then
                             dd1 = "ertabat_zirgroh_vabaste"
-                            w1 = "  and ertabat_zirgroh_vabaste ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "'  "
+                            w1 = "  and code_zirgroh ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "'  "
                             v1 = Trim(TextBoxX8.Text & code_m.ToString & code_m1.ToString & code_m2.ToString & TextBox1.Text)
                         End If
 
@@ -271,9 +271,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                     Dim aa As String = ""
 
 
-                    If TabControl1.SelectedTab.Name = "TabItem3" Then aa = "  and code_m ='" & code_m & "'  "
-                    If TabControl1.SelectedTab.Name = "TabItem4" Then aa = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'  "
-                    If TabControl1.SelectedTab.Name = "TabItem5" Then aa = "  and code_m ='" & code_m & "'  and code_m1 ='" & code_m1 & "'   and code_m2 ='" & code_m2 & "'  "
+                    If TabControl1.SelectedTab.Name <> "TabItem2" Then aa = "  and code_m1 ='" & code_m1 & "'  and code_m2 ='" & code_m2 & "'  and code_m3 ='" & code_m3 & "'  "
 
                     dtrsmall_sal = objDbfunctions.FunQry("SELECT * FROM zirgroh_vabaste_Address  where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & aa, ClsFunction.DataType.DataTable)
                     If dtrsmall_sal.Rows.Count < 1 Then
@@ -284,7 +282,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                         cmd.Parameters.AddWithValue("@code_m3", code_m3)
                         cmd.Parameters.AddWithValue("@salmali", Val(dt1.Rows(taf_dt1).Item(0).ToString))
                         cmd.Parameters.AddWithValue("@code_groh", Val(TextBoxX8.Text))
-                        cmd.Parameters.AddWithValue("@code_m", Trim(TextBox1.Text))
+                        cmd.Parameters.AddWithValue("@code_m", code_m)
                         cmd.Parameters.AddWithValue("@code_a", set_data.code_a)
                         cmd.Parameters.AddWithValue("@code_sh", set_data.code_sh)
                         cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
@@ -293,7 +291,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
                     Else
 
-                        cmd.CommandText = " update  zirgroh_vabaste_Address set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, shomaretamas=@shomaretamas, address=@address where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & Val(TextBox1.Text) & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & aa
+                        cmd.CommandText = " update  zirgroh_vabaste_Address set  ostan=@ostan, shahr=@shahr, code_posti=@code_posti, tel=@tel, email=@email, fax=@fax, shomaretamas=@shomaretamas, address=@address where code_groh=" & Val(TextBoxX8.Text) & "  and code_m=" & code_m & "  and salmali=" & Val(dt1.Rows(taf_dt1).Item(0).ToString) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & aa
 
                     End If
 
@@ -310,7 +308,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, "خطا در ثبت آدرس" & vbCrLf & ex.Message, "خطا")
                     End Try
 
 
