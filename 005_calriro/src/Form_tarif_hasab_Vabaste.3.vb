@@ -111,6 +111,9 @@ Partial Public Class Form_tarif_hasab_Vabaste
             ' t stays empty at the first level, so the deletes match every row under code_m. The
             ' child check above has already refused deletion if deeper rows exist.
             Dim t As String = ""
+            ' Group 8 subgroups are saved in the current fiscal year only (sabt2), so they are deleted there only.
+            Dim y As String = ""
+            If Val(TextBoxX8.Text) = 8 Then y = " and salmali=" & Val(set_data.id_salmali)
             If TabControl1.SelectedTab.Name = "TabItem2" Then code_m = Trim(TextBox1.Text)
             If TabControl1.SelectedTab.Name = "TabItem3" Then
                 t = "  and code_m ='" & code_m & "'  and code_m1 ='" & SqlText(TextBox1.Text) & "'   "
@@ -123,8 +126,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
             End If
             ' The same group, company and t filters are applied to all four tables, so related
             ' rows for the code are removed together.
-            objDbfunctions.FunQry(" delete from zirgroh_vabaste where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from zirgroh_vabaste where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t & y, ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" delete from ertabat_zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_zirgroh='" & code_m & "' and  ertabat =1 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t & y, ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry(" delete from AddressAll where   v1 ='" & SqlText(TextBoxX8.Text) & "' and v2='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
 
             objDbfunctions.FunQry(" delete from  zirgroh_vabasteashgas where   code_groh ='" & SqlText(TextBoxX8.Text) & "' and code_m='" & code_m & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & t, ClsFunction.DataType.DataTable)
