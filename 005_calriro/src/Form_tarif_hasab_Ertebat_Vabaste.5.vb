@@ -36,7 +36,7 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste
                         Dim code_vaz As Integer
                         code_vaz = 0
                         If cc = True Then code_vaz = 1
-                        dt3.Rows.Add(Val(Form_tarif_hasab.dtُُSal.Rows(ss).Item(0).ToString), Val(DataGridView1.Rows(ii).Cells(0).Value.ToString), Val(dt.Rows(ww).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, 1, Trim(Form_tarif_hasab.code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy, Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString & dt.Rows(ww).Item(0).ToString))
+                        dt3.Rows.Add(Val(Form_tarif_hasab.dtُُSal.Rows(ss).Item(0).ToString), Val(DataGridView1.Rows(ii).Cells(0).Value.ToString), Val(dt.Rows(ww).Item(0).ToString), code_g, code_k, code_m, code_t, code_t2, code_vaz, Trim(Form_tarif_hasab.code_hasab(code_g, code_k, code_m, code_t, code_t2)), set_data.code_a, set_data.code_sh, set_data.code_b, set_data.code_da, set_data.code_dy, Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString & dt.Rows(ww).Item(0).ToString))
                     Next
                 End If
             Next
