@@ -106,8 +106,8 @@ Partial Public Class Form_tarif_hasab
     End Sub
 
     ''' <summary>
-    ''' These are the same keys as the form-level handler: F2, F4, F5, F6 and F3. Here F5 calls
-    ''' del_k, while the form handler calls del_kol.
+    ''' These are the same keys as the form-level handler: F2, F4, F6 and F3. F5 is left to the
+    ''' form-level handler, which calls del_kol.
     ''' </summary>
     Private Sub ComboBoxEx3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxEx3.KeyUp
         If e.KeyCode = Keys.F2 Then
@@ -115,9 +115,6 @@ Partial Public Class Form_tarif_hasab
         End If
         If e.KeyCode = Keys.F4 Then
             sabt_kol()
-        End If
-        If e.KeyCode = Keys.F5 Then
-            del_k()
         End If
         If e.KeyCode = Keys.F6 Then
             print()
