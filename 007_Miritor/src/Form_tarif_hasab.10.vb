@@ -236,6 +236,11 @@ Partial Public Class Form_tarif_hasab
                                             GoTo tekrari
                                         End If
                                     End If
+                                    ' Outside groups 6 and 7, an account that already exists in this office is not copied
+                                    ' again.
+                                    If code_g <> 6 And code_g <> 7 And dtab.Rows.Count > 0 Then
+                                        GoTo tekrari
+                                    End If
                                     Dim maxcode_Tafs As String
                                     maxcode_Tafs = objDbfunctions.FunQry(" select max(code_t) as max from tafsili_hasab where salmali=" & Val(dtab23.Rows(i).Item(0).ToString) & "and code_a='" & dtab22.Rows(m).Item(0).ToString().Trim() & "'  and code_sh='" & dtab22.Rows(m).Item(1).ToString().Trim() & "' and code_b='" & dtab22.Rows(m).Item(2).ToString().Trim() & "' and code_da='" & dtab22.Rows(m).Item(3).ToString().Trim & "' and code_dy='" & dtab22.Rows(m).Item(4).ToString().Trim() & "' and  code_g=" & code_g & " and  code_k=" & code_k & "and  code_m=" & code_m & "", DataType.Int16).ToString
 
