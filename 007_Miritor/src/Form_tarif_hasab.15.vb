@@ -239,6 +239,11 @@ Partial Public Class Form_tarif_hasab
 
                                                             End If
 
+                                                            ' Outside groups 6 and 7, an account that already exists in this office is not copied
+                                                            ' again.
+                                                            If code_g <> 6 And code_g <> 7 And dtab.Rows.Count > 0 Then
+                                                                GoTo l2
+                                                            End If
                                                             ' Copies do not reuse the entered code. Each target
                                                             ' takes the next free code_t2 under its own parent
                                                             ' for that year. Example: if the highest existing
