@@ -72,7 +72,7 @@ Partial Public Class Form_tarif_hasab
                     Exit Sub
 
                 End If
-                If Val(TextBoxX14.Text) <> 10000 And Val(TextBoxX14.Text) <> 20000 And Val(TextBoxX14.Text) <> 30000 And Val(TextBoxX14.Text) <> 40000 Then
+                If (Val(TextBoxX14.Text) <> 10000 And Val(TextBoxX14.Text) <> 20000 And Val(TextBoxX14.Text) <> 30000 And Val(TextBoxX14.Text) <> 40000) Or Trim(TextBoxX14.Text) <> CStr(Val(TextBoxX14.Text)) Then
                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX14.Focus()
                     Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class Form_tarif_hasab
                 End If
 
 
-                If Val(TextBoxX14.Text) <> 31000 And Val(TextBoxX14.Text) <> 32000 And Val(TextBoxX14.Text) <> 33000 And Val(TextBoxX14.Text) <> 34000 And Val(TextBoxX14.Text) <> 35000 And Val(TextBoxX14.Text) <> 36000 And Val(TextBoxX14.Text) <> 37000 And Val(TextBoxX14.Text) <> 38000 Then
+                If (Val(TextBoxX14.Text) <> 31000 And Val(TextBoxX14.Text) <> 32000 And Val(TextBoxX14.Text) <> 33000 And Val(TextBoxX14.Text) <> 34000 And Val(TextBoxX14.Text) <> 35000 And Val(TextBoxX14.Text) <> 36000 And Val(TextBoxX14.Text) <> 37000 And Val(TextBoxX14.Text) <> 38000) Or Trim(TextBoxX14.Text) <> CStr(Val(TextBoxX14.Text)) Then
                     Pmsgbox.ShowMessage(1, "لطفا کد بودجه را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX14.Focus()
                     Exit Sub
