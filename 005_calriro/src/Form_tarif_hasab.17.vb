@@ -100,6 +100,16 @@ Partial Public Class Form_tarif_hasab
             Exit Sub
         End If
 
+        If dt.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " دارای مانده بودجه می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBoxX1.Focus()
+            Exit Sub
+        End If
+        If dt_dstchek.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در دسته چک استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBoxX1.Focus()
+            Exit Sub
+        End If
         ' Any row from any UNION branch is enough to block. The selected column value itself is
         ' never read.
         Dim dtdaryaft_kol As DataTable = objDbfunctions.FunQry(str_where, ClsFunction.DataType.DataTable)
