@@ -254,7 +254,7 @@ Partial Public Class Form_tarif_hasab
             ' organisation codes are built into the text.
             com.CommandText = " update goroh_hasab set " _
                       & "sharh=@sharh,DateSabt=@DateSabt" _
-                      & " where code_g=@code_g and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                      & " where code_g=@code_g and salmali=" & Trim(set_data.id_salmali) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
             com.CommandType = CommandType.Text
             com.Parameters.AddWithValue("@sharh", Trim(TextBoxX13.Text))
             com.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
