@@ -171,6 +171,9 @@ Partial Public Class Form_tarif_hasab
         report.RecordSelectionFormula = "{" & table & ".salmali}=" & id_salmali & parents & " and {" & table & ".code_a}='" & code_a & "' and {" & table & ".code_sh}='" & code_sh & "' and {" & table & ".code_b}='" & code_b & "' and {" & table & ".code_da}='" & code_da & "' and {" & table & ".code_dy}='" & code_dy & "'"
         Form_gozaresh.CrystalReportViewer1.ReportSource = report
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        report.Close()
+        report.Dispose()
     End Sub
 
     ''' <summary>
