@@ -292,9 +292,10 @@ Partial Public Class Form_tarif_hasab
         End Try
 
 
-        ' These choices are shown only below the first tab, for groups 7 and 8 when sal99 is set.
+        ' These choices are shown only when the new tab is not the first, for groups 7 and 8 when
+        ' sal99 is set.
         ' Nothing here hides them again.
-        If TabControl1.SelectedTabIndex <> 0 Then
+        If TabControl1.Tabs.IndexOf(e.NewTab) <> 0 Then
             If sal99 And (code_g = 7 Or code_g = 8) Then
                 LabelX13.Visible = True
                 ComboBoxEx4.Visible = True
