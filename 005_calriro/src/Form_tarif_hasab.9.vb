@@ -325,10 +325,10 @@ Partial Public Class Form_tarif_hasab
                     Catch ex As Exception
                         Dim cmd222 As New SqlCommand
                         cmd222.Connection = ClsFunction.setcon()
-                        ' With copying on, this update has no organisation filter, so the same
-                        ' account in that year is updated in every organisation that has it.
+                        ' With copying on, this update is still limited to this organisation: the
+                        ' copies elsewhere carry codes of their own.
                         If CheckBox1.Checked = True Then
-                            cmd222.CommandText = "  update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t   "
+                            cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         Else
                             cmd222.CommandText = " update tafsili_hasab set name_t=@name_t,sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_h=@code_h,DateSabt=@DateSabt where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t=@code_t and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         End If
@@ -406,10 +406,10 @@ Partial Public Class Form_tarif_hasab
                         QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
                         QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
                     Else
-                        ' Same as the normal case but without the organisation filter, so the
-                        ' current-year row is updated in every organisation.
-                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", "@code_t", TextBoxX1.Text)
-                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", "@code_t", TextBoxX1.Text)
+                        ' Same as the normal case: the copies in other organisations carry codes
+                        ' of their own.
+                        QryTable(" update tafsili_hasab set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "'  and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
+                        QryTable(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(i).Item(0).ToString) & "'  and code_t=@code_t and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", "@code_t", TextBoxX1.Text)
                     End If
                 Next
 
