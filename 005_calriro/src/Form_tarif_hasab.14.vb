@@ -320,14 +320,13 @@ countmJ:
                     Try
                         cmdtl2.ExecuteNonQuery()
                     Catch ex As Exception
-                        ' Any exception from the insert leads to this update. With CheckBox1
-                        ' checked, the where clause has no village keys, so every village's row
-                        ' for that year with this code_t2 is updated. Copies numbered by max + 1
-                        ' only match when their number equals this code.
+                        ' Any exception from the insert leads to this update, of this village's
+                        ' row for that year also with CheckBox1 checked: the copies in other
+                        ' villages are numbered by max + 1.
                         Dim cmdtl1 As New SqlCommand
                         cmdtl1.Connection = ClsFunction.setcon()
                         If CheckBox1.Checked = True Then
-                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where    salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and   code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "'  "
+                            cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         Else
                             cmdtl1.CommandText = " update tafsili_hasab2 set name_t2=@name_t2, sharh=@sharh,g_fahal=@g_fahal,maheat_h=@maheat_h,code_boje=@code_boje,code_h=@code_h,DateSabt=@DateSabt where  salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "' and  code_k='" & code_k & "' and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t='" & code_t & "' and code_t2='" & Trim(TextBoxX1.Text).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                         End If
@@ -408,9 +407,9 @@ countmJ:
                         ' removed before Val, e.g. "1,250,000" becomes 1250000.
                         objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                     Else
-                        ' With CheckBox1 checked there is no village filter, so the same ceiling
-                        ' is written to every village's row with this code in the current year.
-                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "'  ", ClsFunction.DataType.DataTable)
+                        ' With CheckBox1 checked the ceiling still goes to this village only: the
+                        ' copies in other villages carry codes of their own.
+                        objDbfunctions.FunQry(" update tafsili_hasab2 set Sagf='" & Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")) & "'  where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                     End If
                 Next
             End If
