@@ -233,6 +233,9 @@ Partial Public Class Form_tarif_hasab
                                         ' duplicate.
                                         If dt54.Rows.Count > 0 Then Continue For
                                     End If
+                                    ' Outside groups 6 and 7, an account that already exists in this organisation is not
+                                    ' copied again.
+                                    If code_g <> 6 And code_g <> 7 And dtab.Rows.Count > 0 Then Continue For
                                     Dim dtMax_t As Object = objDbfunctions.FunQry(" select max(code_t) as max from tafsili_hasab where salmali=" & Val(dt4.Rows(ph2).Item(0).ToString) & "and code_a='" & dt3.Rows(ph1).Item(0).ToString.Trim & "'  and code_sh='" & dt3.Rows(ph1).Item(1).ToString.Trim & "' and code_b='" & dt3.Rows(ph1).Item(2).ToString.Trim & "' and code_da='" & dt3.Rows(ph1).Item(3).ToString.Trim & "' and code_dy='" & dt3.Rows(ph1).Item(4).ToString.Trim & "' and  code_g=" & code_g & " and  code_k=" & code_k & "and  code_m=" & code_m & "", ClsFunction.DataType.Int16)
                                     ' The copy is renumbered as the highest code_t under that
                                     ' parent plus one, e.g. 14 gives 15, so its code can differ
