@@ -235,6 +235,11 @@ Partial Public Class Form_tarif_hasab
                                             GoTo countmJ
                                         End If
                                     End If
+                                    ' Outside groups 6 and 7, an account that already exists in this village is not copied
+                                    ' again.
+                                    If code_g <> 6 And code_g <> 7 And dtab.Rows.Count > 0 Then
+                                        GoTo countmJ
+                                    End If
                                     ' The copy gets the next second-level number in the target
                                     ' village and year, not the code typed here. Example: if that
                                     ' village's siblings reach 7, the copy is numbered 8. So the
