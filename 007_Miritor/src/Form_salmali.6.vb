@@ -12,7 +12,7 @@ Partial Public Class Form_salmali
     ''' </summary>
     Private Sub InsertCoding(ByVal sal As String)
         Dim sql As String
-        ' NoeMali 3 clears code_g 6 and 7, and NoeMali 1 or 5 clears 8 and 7. Each branch deletes
+        ' NoeMali 3 clears code_g 6 and 7, and NoeMali 1, 2 or 5 clears 8 and 7. Each branch deletes
         ' from all five account tables, limited to the year and the set_data organization keys.
         ' The deletes run before the imports so that a second import for the same year replaces
         ' those groups instead of adding a copy beside the old rows. The year is Val of TextBoxX1:
@@ -24,7 +24,7 @@ Partial Public Class Form_salmali
             sql = sql & " delete  from tafsili_hasab where  (code_g='6' or code_g='7') and      salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
             sql = sql & " delete  from tafsili_hasab2 where  (code_g='6' or code_g='7') and      salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
         End If
-        If set_narmafzar.NoeMali = 1 Or set_narmafzar.NoeMali = 5 Or set_narmafzar.NoeMali = 5 Then
+        If set_narmafzar.NoeMali = 1 Or set_narmafzar.NoeMali = 5 Or set_narmafzar.NoeMali = 2 Then
             sql = " delete  from goroh_hasab where  (code_g='8' or code_g='7') and    salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
             sql = sql & " delete  from kol_hasab where  (code_g='8' or code_g='7') and      salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
             sql = sql & " delete  from moein_hasab where  (code_g='8' or code_g='7') and      salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
