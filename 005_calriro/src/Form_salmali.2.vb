@@ -344,10 +344,9 @@ Partial Public Class Form_salmali
                         Next
                     End If
 
-                    ' CDbl of a NULL cell fails, because DBNull.ToString gives an empty string.
-                    ' These conversions run before the Try, which covers only ExecuteNonQuery. So
-                    ' one NULL amount or date column in the source leaves the method and stops
-                    ' every later copy, while an insert that fails only skips its own row.
+                    ' A NULL or blank amount or date cell is passed as NULL. A non-numeric one
+                    ' still makes CDbl throw before the Try, which covers only ExecuteNonQuery,
+                    ' and leaves the method, while an insert that fails only skips its own row.
                     dtabt = objDbfunctions.FunQry("SELECT * from moshakhasat_chek   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'" _
                                                    + " and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "'", ClsFunction.DataType.DataTable)
                     If dtabt.Rows.Count > 0 Then
@@ -361,18 +360,18 @@ Partial Public Class Form_salmali
                             cmd14.Parameters.AddWithValue("@code_1", Trim(dtabt.Rows(A1WU).Item("code_1").ToString))
                             cmd14.Parameters.AddWithValue("@code_2", Trim(dtabt.Rows(A1WU).Item("code_2").ToString))
                             cmd14.Parameters.AddWithValue("@nomode", Trim(dtabt.Rows(A1WU).Item("nomode").ToString))
-                            cmd14.Parameters.AddWithValue("@v_ch", CDbl(dtabt.Rows(A1WU).Item("v_ch").ToString))
-                            cmd14.Parameters.AddWithValue("@h_ch", CDbl(dtabt.Rows(A1WU).Item("h_ch").ToString))
-                            cmd14.Parameters.AddWithValue("@v_mab_a", CDbl(dtabt.Rows(A1WU).Item("v_mab_a").ToString))
-                            cmd14.Parameters.AddWithValue("@h_mab_a", CDbl(dtabt.Rows(A1WU).Item("h_mab_a").ToString))
-                            cmd14.Parameters.AddWithValue("@v_mab_h", CDbl(dtabt.Rows(A1WU).Item("v_mab_h").ToString))
-                            cmd14.Parameters.AddWithValue("@h_mab_h", CDbl(dtabt.Rows(A1WU).Item("h_mab_h").ToString))
-                            cmd14.Parameters.AddWithValue("@v_date_a", CDbl(dtabt.Rows(A1WU).Item("v_date_a").ToString))
-                            cmd14.Parameters.AddWithValue("@h_date_a", CDbl(dtabt.Rows(A1WU).Item("h_date_a").ToString))
-                            cmd14.Parameters.AddWithValue("@v_date_h", CDbl(dtabt.Rows(A1WU).Item("v_date_h").ToString))
-                            cmd14.Parameters.AddWithValue("@h_date_h", CDbl(dtabt.Rows(A1WU).Item("h_date_h").ToString))
-                            cmd14.Parameters.AddWithValue("@v_vagh", CDbl(dtabt.Rows(A1WU).Item("v_vagh").ToString))
-                            cmd14.Parameters.AddWithValue("@h_vagh", CDbl(dtabt.Rows(A1WU).Item("h_vagh").ToString))
+                            cmd14.Parameters.AddWithValue("@v_ch", NumOrNull(dtabt.Rows(A1WU).Item("v_ch"), False))
+                            cmd14.Parameters.AddWithValue("@h_ch", NumOrNull(dtabt.Rows(A1WU).Item("h_ch"), False))
+                            cmd14.Parameters.AddWithValue("@v_mab_a", NumOrNull(dtabt.Rows(A1WU).Item("v_mab_a"), False))
+                            cmd14.Parameters.AddWithValue("@h_mab_a", NumOrNull(dtabt.Rows(A1WU).Item("h_mab_a"), False))
+                            cmd14.Parameters.AddWithValue("@v_mab_h", NumOrNull(dtabt.Rows(A1WU).Item("v_mab_h"), False))
+                            cmd14.Parameters.AddWithValue("@h_mab_h", NumOrNull(dtabt.Rows(A1WU).Item("h_mab_h"), False))
+                            cmd14.Parameters.AddWithValue("@v_date_a", NumOrNull(dtabt.Rows(A1WU).Item("v_date_a"), False))
+                            cmd14.Parameters.AddWithValue("@h_date_a", NumOrNull(dtabt.Rows(A1WU).Item("h_date_a"), False))
+                            cmd14.Parameters.AddWithValue("@v_date_h", NumOrNull(dtabt.Rows(A1WU).Item("v_date_h"), False))
+                            cmd14.Parameters.AddWithValue("@h_date_h", NumOrNull(dtabt.Rows(A1WU).Item("h_date_h"), False))
+                            cmd14.Parameters.AddWithValue("@v_vagh", NumOrNull(dtabt.Rows(A1WU).Item("v_vagh"), False))
+                            cmd14.Parameters.AddWithValue("@h_vagh", NumOrNull(dtabt.Rows(A1WU).Item("h_vagh"), False))
                             cmd14.Parameters.AddWithValue("@code_g", Trim(dtabt.Rows(A1WU).Item("code_g").ToString))
                             cmd14.Parameters.AddWithValue("@code_k", Trim(dtabt.Rows(A1WU).Item("code_k").ToString))
                             cmd14.Parameters.AddWithValue("@code_m", Trim(dtabt.Rows(A1WU).Item("code_m").ToString))
@@ -757,8 +756,9 @@ Partial Public Class Form_salmali
             End If
 
                 ' This copy and the ones after it run whether or not the name matched exactly one
-                ' year. They read dtab.Rows(0) with no count check, so the lookup must have
-                ' returned at least one row; with several rows, the first is taken as the source.
+                ' year. With no match they are skipped; with several rows, the first is taken as
+                ' the source.
+                If dtab.Rows.Count = 0 Then Exit Sub
                 ' The explicit column list fixes the positions read below: Item(1) is code_g
                 ' through Item(11) tadad, and code_t2 is read by name.
                 dtabt = objDbfunctions.FunQry("SELECT salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,sh_sh,sh_pa,tadad, code_t2 from test_moror_dastachek      where  salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'" _
@@ -779,11 +779,10 @@ Partial Public Class Form_salmali
                     cmd14.Parameters.AddWithValue("@name_h", Trim(dtabt.Rows(A1WU).Item(6).ToString))
                     cmd14.Parameters.AddWithValue("@code_dasta", Val(dtabt.Rows(A1WU).Item(7).ToString))
                     cmd14.Parameters.AddWithValue("@name_dasta", Trim(dtabt.Rows(A1WU).Item(8).ToString))
-                    ' CDec fails on a NULL or blank cell just as CDbl does, and it also runs
-                    ' outside the Try. sh_sh and sh_pa must therefore be filled in every source
-                    ' row.
-                    cmd14.Parameters.AddWithValue("@sh_sh", CDec(dtabt.Rows(A1WU).Item(9).ToString))
-                    cmd14.Parameters.AddWithValue("@sh_pa", CDec(dtabt.Rows(A1WU).Item(10).ToString))
+                    ' A NULL or blank sh_sh or sh_pa is passed as NULL. CDec throws on a
+                    ' non-numeric one, outside the Try.
+                    cmd14.Parameters.AddWithValue("@sh_sh", NumOrNull(dtabt.Rows(A1WU).Item(9), True))
+                    cmd14.Parameters.AddWithValue("@sh_pa", NumOrNull(dtabt.Rows(A1WU).Item(10), True))
                     cmd14.Parameters.AddWithValue("@tadad", Val(dtabt.Rows(A1WU).Item(11).ToString))
                     cmd14.Parameters.AddWithValue("@code_a", code_a)
                     cmd14.Parameters.AddWithValue("@code_sh", code_sh)
@@ -1037,5 +1036,12 @@ Partial Public Class Form_salmali
 
 
     End Sub
+
+    Private Function NumOrNull(ByVal v As Object, ByVal asDecimal As Boolean) As Object
+        Dim s As String = Trim(v.ToString)
+        If s = "" Then Return DBNull.Value
+        If asDecimal Then Return CDec(s)
+        Return CDbl(s)
+    End Function
 
 End Class
