@@ -667,11 +667,12 @@ Partial Public Class Form_salmali
                 sellcom26.Parameters.AddWithValue("@name_h", Trim(dtb.Rows(i).Item(6).ToString))
                 sellcom26.Parameters.AddWithValue("@code_dasta", Val(dtb.Rows(i).Item(7).ToString))
                 sellcom26.Parameters.AddWithValue("@name_dasta", Trim(dtb.Rows(i).Item(8).ToString))
-                ' CDec, unlike Val, throws on text that is not a number. The conversion runs
-                ' outside the Try, so such a value ends the routine at this row, and the later
-                ' cheque and group copies do not run.
-                sellcom26.Parameters.AddWithValue("@sh_sh", CDec(dtb.Rows(i).Item(9).ToString))
-                sellcom26.Parameters.AddWithValue("@sh_pa", CDec(dtb.Rows(i).Item(10).ToString))
+                ' A NULL or blank sh_sh or sh_pa is passed as NULL. CDec, unlike Val, throws on
+                ' other text that is not a number. The conversion runs outside the Try, so such a
+                ' value ends the routine at this row, and the later cheque and group copies do not
+                ' run.
+                sellcom26.Parameters.AddWithValue("@sh_sh", NumOrNull(dtb.Rows(i).Item(9), True))
+                sellcom26.Parameters.AddWithValue("@sh_pa", NumOrNull(dtb.Rows(i).Item(10), True))
                 sellcom26.Parameters.AddWithValue("@tadad", Val(dtb.Rows(i).Item(11).ToString))
                 sellcom26.Parameters.AddWithValue("@code_a", code_a)
                 sellcom26.Parameters.AddWithValue("@code_sh", code_sh)
