@@ -204,12 +204,12 @@ Partial Public Class Form_salmali
                     If dtExcel.Rows.Count > 0 Then
                         For j As Integer = 0 To dtExcel.Rows.Count - 1
                             ' Each sheet row can flag up to three levels. zv > 0 flags the
-                            ' sub-group row whose code_m1 is 0. m1 > 0 flags the row with that
-                            ' code_m1 and code_m2 = 0. m2 > 0 flags the exact code_m1 and code_m2
-                            ' row. For example, zv 3, m1 2 and m2 0 flag two rows. An empty cell
-                            ' converts to 0 and flags nothing at that level.
+                            ' sub-group row whose code_m1 and code_m2 are 0. m1 > 0 flags the
+                            ' row with that code_m1 and code_m2 = 0. m2 > 0 flags the exact
+                            ' code_m1 and code_m2 row. For example, zv 3, m1 2 and m2 0 flag two
+                            ' rows. An empty cell converts to 0 and flags nothing at that level.
                             If Val(dtExcel.Rows(j).Item("zv").ToString) > 0 Then
-                                objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & set_data.id_salmali & "'  and   code_g='" & Val(dtExcel.Rows(j).Item("code_g").ToString) & "'  and  code_k='" & Val(dtExcel.Rows(j).Item("code_k").ToString) & "'  and  code_m='" & Val(dtExcel.Rows(j).Item("code_m").ToString) & "'  and  code_t='" & Val(dtExcel.Rows(j).Item("code_t").ToString) & "'  and  code_t2='" & Val(dtExcel.Rows(j).Item("code_t2").ToString) & "'  and  code_groh='" & Val(dtExcel.Rows(j).Item("gv").ToString) & "'  and code_zirgroh='" & Val(dtExcel.Rows(j).Item("zv").ToString) & "' and code_m1=0  and code_m1=0 ", ClsFunction.DataType.DataTable)
+                                objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & set_data.id_salmali & "'  and   code_g='" & Val(dtExcel.Rows(j).Item("code_g").ToString) & "'  and  code_k='" & Val(dtExcel.Rows(j).Item("code_k").ToString) & "'  and  code_m='" & Val(dtExcel.Rows(j).Item("code_m").ToString) & "'  and  code_t='" & Val(dtExcel.Rows(j).Item("code_t").ToString) & "'  and  code_t2='" & Val(dtExcel.Rows(j).Item("code_t2").ToString) & "'  and  code_groh='" & Val(dtExcel.Rows(j).Item("gv").ToString) & "'  and code_zirgroh='" & Val(dtExcel.Rows(j).Item("zv").ToString) & "' and code_m1=0  and code_m2=0 ", ClsFunction.DataType.DataTable)
                             End If
                             If Val(dtExcel.Rows(j).Item("m1").ToString) > 0 Then
                                 objDbfunctions.FunQry(" update ertabat_zirgroh_vabaste set ertabat='1'  where salmali='" & set_data.id_salmali & "'  and   code_g='" & Val(dtExcel.Rows(j).Item("code_g").ToString) & "'  and  code_k='" & Val(dtExcel.Rows(j).Item("code_k").ToString) & "'  and  code_m='" & Val(dtExcel.Rows(j).Item("code_m").ToString) & "'  and  code_t='" & Val(dtExcel.Rows(j).Item("code_t").ToString) & "'  and  code_t2='" & Val(dtExcel.Rows(j).Item("code_t2").ToString) & "'  and  code_groh='" & Val(dtExcel.Rows(j).Item("gv").ToString) & "'  and code_zirgroh='" & Val(dtExcel.Rows(j).Item("zv").ToString) & "' and code_m1='" & Val(dtExcel.Rows(j).Item("m1").ToString) & "'  and code_m2=0 ", ClsFunction.DataType.DataTable)
