@@ -8,9 +8,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim dt As DataTable
         Dim daryafti1, daryafti_jadval As Double
 
-        ' The temporary table is emptied first so it holds only the chosen period; months from an
-        ' earlier run would otherwise be summed again.
-        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        ' The temporary table's rows of the current company keys are emptied first so they hold only
+        ' the chosen period; months from an earlier run would otherwise be summed again.
+        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
         ' This builds "year/month/20" from the start year box and month combo. Day 20 exists in
         ' every month, so the date stays valid as it steps forward.
