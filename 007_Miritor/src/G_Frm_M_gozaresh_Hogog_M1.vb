@@ -388,9 +388,9 @@ Public Class G_Frm_M_gozaresh_Hogog_M1
         j = Val(G_Frm_M_gozaresh_Hogog1.c1.SelectedIndex + 1)
 
         ' Every later sum reads from p_M_Mohasebe_HogogShowKoliFuShow. That table is emptied and
-        ' refilled on each lode, so this step must stay before the value loops. The delete has no
-        ' condition, so all rows in the table are removed.
-        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        ' refilled on each lode, so this step must stay before the value loops. The delete takes
+        ' the rows of the current company keys only, the rows every sum below reads.
+        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         If Val(G_Frm_M_gozaresh_Hogog1.c1.SelectedIndex + 1) = 13 Then
             ' Month index 12, which is 13 after adding one, stands for the whole year. It passes 0
             ' as the month to p_M_Mohasebe_HogogShowKoliFu and drops the mah_jari filter.
