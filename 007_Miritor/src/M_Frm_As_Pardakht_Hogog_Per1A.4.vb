@@ -4,9 +4,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
     Friend WithEvents TextboxX_fensaroAll2 As fensaro.TextboxX_fensaroAll
 
     Private Sub M_Frm_As_Pardakht_Hogog_Per1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The whole table is emptied, not just the current company's rows, so every open of this
-        ' screen rebuilds it. This must run before the insert and before dtmab reads it back.
-        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        ' The current company's rows of the table are emptied, so every open of this screen
+        ' rebuilds them. This must run before the insert and before dtmab reads it back.
+        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         ' Only when c3 is at index 0 does the function get the chosen year and month. Otherwise
         ' all three numeric arguments are zero.
         If M_Frm_As_Pardakht_Hogog1A.c3.SelectedIndex = 0 Then
