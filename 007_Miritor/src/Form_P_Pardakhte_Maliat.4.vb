@@ -14,9 +14,9 @@ Partial Public Class Form_P_Pardakhte_Maliat
         If c2.SelectedIndex = -1 Then
             Exit Sub
         End If
-        ' This clears every row of the shared scratch table, not just this company's rows. It must
-        ' run before the insert below so the monthly sum only sees freshly computed rows.
-        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow ", ClsFunction.DataType.DataTable)
+        ' This clears this company's rows of the shared scratch table. It must run before the
+        ' insert below so the monthly sum only sees freshly computed rows.
+        objDbfunctions.FunQry(" delete  from p_M_Mohasebe_HogogShowKoliFuShow where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
         objDbfunctions.FunQry(" insert into  p_M_Mohasebe_HogogShowKoliFuShow " & _
                           " select olaviat,code_estakhdam, sal_jari, mah_jari, code_p, name_amalkar, magdar, noe_amalkar, Noe, code_a, code_sh, code_b, code_da, code_dy from  p_M_Mohasebe_HogogShowKoliFu('" & set_data.code_da & "','" & set_data.code_dy & "'   ," & 0 & "," & Val(c1.Text) & " ," & Val(c2.SelectedIndex + 1) & " )" & _
