@@ -8,9 +8,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
     End Sub
 
     ''' <summary>
-    ''' Appends exactly twelve rows to the fish_hogog table for the grid row at row_count, filling
-    ''' work time into columns 0-1, earnings into 2-3 (with overflow in 9-10) and deductions into
-    ''' 4-5.
+    ''' Appends twelve rows, or as many as the work-time or deduction list needs, to the fish_hogog
+    ''' table for the grid row at row_count, filling work time into columns 0-1, earnings into 2-3
+    ''' (with overflow in 9-10) and deductions into 4-5.
     ''' </summary>
     Private Sub print_fishHame2(ByVal row_count As Integer, ByVal noe As String)
         Dim sum_daryafti As Decimal
@@ -157,10 +157,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         If dt_karkard_h.Rows.Count > 0 Then detail_hame = dt_karkard_h.Rows.Count
         If dt_detail.Rows.Count > detail_hame Then detail_hame = dt_detail.Rows.Count
         If dt33.Rows.Count > detail_hame Then detail_hame = dt33.Rows.Count
-        ' Together with the next line, this fixes the slip at twelve rows whatever the list
-        ' lengths, so the check below always passes.
+        ' The slip has at least twelve rows, and more when the work-time or deduction list is
+        ' longer; earnings past twelve wrap into the second pair of columns.
         If detail_hame < 12 Then detail_hame = 12
-        If detail_hame > 12 Then detail_hame = 12
+        If detail_hame > 12 Then detail_hame = Math.Max(12, Math.Max(dt_karkard_h.Rows.Count, dt33.Rows.Count))
         Dim hesabBank As String
         hesabBank = ""
         ' Takes the personal account with the latest tarikh_ejra on or before the first of the
@@ -174,7 +174,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         irow = dshame.Tables("fish_hogog").Rows.Count
         If detail_hame > 0 Then
             For i As Integer = 0 To detail_hame - 1
-                ' The employee cells, the net total and the account are repeated on all twelve
+                ' The employee cells, the net total and the account are repeated on all the slip's
                 ' rows. The other cells are placeholders filled below.
                 dshame.Tables("fish_hogog").Rows.Add("", "", "", 0, "", 0, Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString), Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString), sum_daryafti, "", 0, hesabBank)
             Next
