@@ -648,8 +648,8 @@ Partial Public Class Form_salmali
                 ' A null or empty sh_sh or sh_pa is sent as NULL; any other value goes through
                 ' CDec, which throws on non-numeric text, where Val would give 0. These lines
                 ' sit outside the Try.
-                cmddastachek.Parameters.AddWithValue("@sh_sh", If(Trim(dtabdastachek.Rows(i).Item(9).ToString) = "", CObj(DBNull.Value), CObj(CDec(dtabdastachek.Rows(i).Item(9).ToString))))
-                cmddastachek.Parameters.AddWithValue("@sh_pa", If(Trim(dtabdastachek.Rows(i).Item(10).ToString) = "", CObj(DBNull.Value), CObj(CDec(dtabdastachek.Rows(i).Item(10).ToString))))
+                cmddastachek.Parameters.AddWithValue("@sh_sh", NumOrNull(dtabdastachek.Rows(i).Item(9), True))
+                cmddastachek.Parameters.AddWithValue("@sh_pa", NumOrNull(dtabdastachek.Rows(i).Item(10), True))
                 cmddastachek.Parameters.AddWithValue("@tadad", Val(dtabdastachek.Rows(i).Item(11).ToString))
                 cmddastachek.Parameters.AddWithValue("@code_a", code_a)
                 cmddastachek.Parameters.AddWithValue("@code_sh", code_sh)
