@@ -97,6 +97,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
                                 " ORDER BY p_av_moarefi_mazaya.sort,sale_sodor DESC, mahe_sodor DESC ", DataType.DataTable)
 
         dt_mazaya2 = SelectDistinct(dt_mazaya2, "name_mazaya")
+        column_karkard_moaser = ""
 
 
         If dt_mazaya2.Rows.Count > 0 Then
@@ -697,7 +698,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
 
                 End Try
 
-                If i <> DataGridView1.Rows.Count - 1 Then
+                If i <> DataGridView1.Rows.Count - 1 AndAlso column_karkard_moaser <> "" Then
                     sum_row_EydiPay = sum_row_EydiPay + Val(CDec(Replace(Trim(DataGridView1.Rows(i).Cells(column_karkard_moaser).Value.ToString), ",", "")))
                 End If
                 For j = 1 To DataGridView1.Columns.Count - 1
@@ -1024,7 +1025,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
                 mostamar_number_da = 0
 
                 mablgh_mostamar_etelaate_mahane = ""
-                dt_etelaat = objDbfunctions.FunQry(" select name,magdar from p_Ev_Etelaate_Mahane where  code_estakhdam=" & Val(G_Frm_M_gozaresh_Hogog2.t4.Text) & " and sal_jari=" & Val(G_Frm_M_gozaresh_Hogog2.t1.Text) & " and mah_jari=" & Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex) & " and code_p=N'" & Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & _
+                dt_etelaat = objDbfunctions.FunQry(" select name,magdar from p_Ev_Etelaate_Mahane where  code_estakhdam=" & Val(G_Frm_M_gozaresh_Hogog2.t4.Text) & " and sal_jari=" & Val(G_Frm_M_gozaresh_Hogog2.t1.Text) & " and mah_jari=" & Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex) & " and code_p=N'" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t2.Text)) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'" & _
                                             "   and name like N'%" & Trim(dt.Rows(j)(0).ToString) & "%' and noe like N'%k%'", DataType.DataTable)
 
                 If dt_etelaat.Rows.Count > 0 Then
@@ -1176,7 +1177,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
         Dim shmare_hesab As String = ""
 
         Dim dt_shmare_hesab As DataTable
-        dt_shmare_hesab = objDbfunctions.FunQry(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<='" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t1.Text)) & "/" & Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex).ToString & "/01'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<='" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t1.Text)) & "/" & Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex).ToString & "/01' and code_p=N'" & sql_text(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  )and code_p=N'" & sql_text(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString)) & "'", DataType.DataTable)
+        dt_shmare_hesab = objDbfunctions.FunQry(" select shomare_hesab from p_ep_bank_show where tarikh_ejra<='" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t1.Text)) & "/" & set_mah(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex.ToString) & "/01'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where tarikh_ejra<='" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t1.Text)) & "/" & set_mah(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex.ToString) & "/01' and code_p=N'" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t2.Text)) & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  )and code_p=N'" & sql_text(Trim(G_Frm_M_gozaresh_Hogog2.t2.Text)) & "'", DataType.DataTable)
 
         If dt_shmare_hesab.Rows.Count > 0 Then
             shmare_hesab = Trim(dt_shmare_hesab.Rows(0)(0).ToString)
@@ -1190,8 +1191,8 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
         rfh.SetParameterValue("mablag_pardakhty_ba_horof", mablagh_pardakhty_with_horof)
 
         rfh.SetParameterValue("sharh", "مبلغ " & mablagh_pardakhty_with_horof & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog2.c1.SelectedIndex)) & " سال" & Trim(G_Frm_M_gozaresh_Hogog2.t1.Text) & "به شماره حساب" & shmare_hesab & " واریز شد")
-        rfh.SetParameterValue("code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
-        rfh.SetParameterValue("name_p", Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString))
+        rfh.SetParameterValue("code_p", Trim(G_Frm_M_gozaresh_Hogog2.t2.Text))
+        rfh.SetParameterValue("name_p", Trim(G_Frm_M_gozaresh_Hogog2.t3.Text))
         If noe = "taki" Then
             Form_gozaresh.CrystalReportViewer1.ReportSource = rfh
             Form_gozaresh.ShowDialog()
@@ -1200,6 +1201,8 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
             rfh.PrintToPrinter(1, False, 1, 1000)
 
         End If
+        rfh.Close()
+        rfh.Dispose()
 
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
@@ -1221,7 +1224,7 @@ Public Class G_Frm_M_gozaresh_Hogog_M21
             If ShowMessage(1, "آیا می خواهید برای همه پرسنل انتخابی فیش حقوق چاپ شود", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                 Return
             End If
-            For j = 1 To DataGridView1.Rows.Count - 2
+            For j = 0 To DataGridView1.Rows.Count - 2
                 print_fish(j, "hame")
             Next
 
