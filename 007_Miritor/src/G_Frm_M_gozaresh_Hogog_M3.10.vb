@@ -138,8 +138,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         col = 0
         o = 0
 
-        ' Any error ends the column scan silently, keeping only the rows and the k value collected
-        ' so far.
+        ' Any error ends the column scan, reports the error message and produces no slip.
         Try
             bime_bikari3 = 0
             ' Columns 0 and 1 hold the staff code and name, which are read separately for the
@@ -147,7 +146,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             For I_col = 2 To DataGridView1.Columns.Count - 1
                 ' An empty cell is written back to the grid as 0 so the Val conversions below see
                 ' a number.
-                If DataGridView1.Rows(row_count).Cells(I_col).Value = Nothing Then DataGridView1.Rows(row_count).Cells(I_col).Value = 0
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(I_col).Value) OrElse DataGridView1.Rows(row_count).Cells(I_col).Value = Nothing Then DataGridView1.Rows(row_count).Cells(I_col).Value = 0
                 col = I_col
                 If col = 34 Then
                 End If
@@ -240,7 +239,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                 End If
             Next I_col
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         ' r is the larger of the earnings and deductions counts, so each village gets r rows with
         ' earnings and deductions side by side. With 5 earnings and 3 deductions, rows 3 and 4
