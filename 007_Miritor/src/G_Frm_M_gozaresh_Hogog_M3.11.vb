@@ -106,7 +106,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 ' An empty cell is written back into the grid itself as 0, so the Val(...ToString)
                 ' calls below never see Nothing.
-                If DataGridView1.Rows(row_count).Cells(j).Value = Nothing Then DataGridView1.Rows(row_count).Cells(j).Value = 0
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(j).Value) OrElse DataGridView1.Rows(row_count).Cells(j).Value = Nothing Then DataGridView1.Rows(row_count).Cells(j).Value = 0
 
                 sh = j
                 If sh = 34 Then
@@ -202,7 +202,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
             ' This guards the division by jam_kh. It can only happen if Jamiyat parses to 0
             ' despite the query filter.
-            If jam_kh = 0 Then Exit Sub
+            If jam_kh = 0 Then oRep.Close() : oRep.Dispose() : Exit Sub
 
             For jd As Integer = 0 To dahyari.Rows.Count - 1
                 Dim row1 As Integer = 0
@@ -300,8 +300,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         oRep.SetParameterValue("NoeNarafzar", "3")
 
         oRep.SetParameterValue("Noe", "فیش حقوق سالانه")
-        ' Errors from the viewer or the printer are swallowed, so the caller gets no sign of
-        ' failure.
+        ' Errors from the viewer or the printer are shown to the user in a message box.
         Try
             If noe = "taki" Then
                 Form_gozaresh.CrystalReportViewer1.ReportSource = oRep
@@ -311,8 +310,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                 oRep.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
+        oRep.Close()
+        oRep.Dispose()
     End Sub
 
 End Class
