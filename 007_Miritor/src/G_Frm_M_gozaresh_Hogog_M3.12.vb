@@ -121,7 +121,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             ' The scan starts at column 2 because columns 0 and 1 hold the code and name used for
             ' the report parameters.
             For jj As Integer = 2 To DataGridView1.Columns.Count - 1
-                If DataGridView1.Rows(row_count).Cells(jj).Value = Nothing Then
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(jj).Value) OrElse DataGridView1.Rows(row_count).Cells(jj).Value = Nothing Then
                     DataGridView1.Rows(row_count).Cells(jj).Value = 0
                 End If
                 col_count = jj
@@ -231,6 +231,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             ' This exit prevents a division by zero in the shares below, and no slip is shown or
             ' printed.
             If Mablagh_Jamiyat_dehyari = 0 Then
+                rep_fish.Close()
+                rep_fish.Dispose()
                 Exit Sub
             End If
 
@@ -359,7 +361,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            If noe = "taki" Then Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep_fish.Close()
+            rep_fish.Dispose()
         End Try
 
     End Sub
