@@ -181,9 +181,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                         End If
                     Next
                 Else
-                    ' With no work items, the work-time cell starts with a single "0" line before
-                    ' the effective-work value.
-                    Dim str_zero As String = "0"
+                    ' With no work items, the work-time cell holds only the effective-work value.
+                    Dim str_zero As String = ""
                     If str_karkard = "" Then
                         str_karkard = str_zero
                     Else
