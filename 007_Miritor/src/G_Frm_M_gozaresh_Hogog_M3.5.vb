@@ -253,6 +253,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Else
             ' Prints one uncollated copy of pages 1 to 1000.
             rep.PrintToPrinter(1, False, 1, 1000)
+            rep.Close()
+            rep.Dispose()
         End If
 
 
