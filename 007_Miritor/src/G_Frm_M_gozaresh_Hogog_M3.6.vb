@@ -99,15 +99,14 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim mashmol_bime As Double = 0
         Dim Col_Indexc_mashmol_bime As Integer = 0
         Dim mashmol_maliat As Double = 0
-        ' Any exception ends the column scan, and the report is still built from whatever was
-        ' collected up to that point.
+        ' Any exception ends the column scan; the error is shown and no report is built.
         Try
             Dim bime_kargar As Double = 0
             ' Columns 0 and 1 hold code_p and the name, so the scan starts at 2.
             For i = 2 To DataGridView1.Columns.Count - 1
                 ' Empty cells are written back into the grid as 0, which changes the grid itself
                 ' and not only this report.
-                If DataGridView1.Rows(row_count).Cells(i).Value = Nothing Then DataGridView1.Rows(row_count).Cells(i).Value = 0
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(i).Value) OrElse DataGridView1.Rows(row_count).Cells(i).Value = Nothing Then DataGridView1.Rows(row_count).Cells(i).Value = 0
                 Col_Indexc_mashmol_bime = i
                 If DataGridView1.Columns(i).Visible = True Then
                     If Trim(DataGridView1.Columns(i).Name) = "bime_mashmol" Then mashmol_bime = Val(DataGridView1.Rows(row_count).Cells(i).Value.ToString)
@@ -167,7 +166,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
 
@@ -278,13 +278,13 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                 Form_gozaresh.ShowDialog()
             Else
                 ' This prints one copy, uncollated, for pages 1 to 1000. Errors in showing or
-                ' printing are ignored.
+                ' printing are shown to the user.
                 rep_Fish_Hogog.PrintToPrinter(1, False, 1, 1000)
 
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
