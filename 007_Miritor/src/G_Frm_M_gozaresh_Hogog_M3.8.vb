@@ -133,8 +133,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim ii As Integer = 0
 
 
-        ' Any exception ends the column scan early. The rows collected so far are still used and
-        ' the slip is still produced.
+        ' Any exception ends the column scan early. The error is shown and no slip is produced.
         Try
 
 
@@ -143,7 +142,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 ' Empty cells are written back into the grid as 0 so the ToString calls below do
                 ' not fail.
-                If DataGridView1.Rows(row_count).Cells(ad).Value = Nothing Then
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(ad).Value) OrElse DataGridView1.Rows(row_count).Cells(ad).Value = Nothing Then
                     DataGridView1.Rows(row_count).Cells(ad).Value = 0
                 End If
 
@@ -236,7 +235,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
             Next
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
+            Return
         End Try
 
         ' Each village needs as many rows as the longer of the two lists, so that deductions and
@@ -402,6 +402,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             End If
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
