@@ -167,6 +167,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             Next
             ' Guards the divisions below. On a zero total the method returns with no report.
             If jami_dhy = 0 Then
+                CType(rep, ReportDocument).Close()
+                CType(rep, ReportDocument).Dispose()
                 Exit Sub
             End If
             For i = 0 To dt_dehyari.Rows.Count - 1
@@ -273,11 +275,14 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                 Form_gozaresh.ShowDialog()
             Else
                 ' Prints one uncollated copy of pages 1 to 1000. As with the preview, errors are
-                ' swallowed.
+                ' shown to the user.
                 CType(rep, ReportDocument).PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            CType(rep, ReportDocument).Close()
+            CType(rep, ReportDocument).Dispose()
         End Try
     End Sub
 
