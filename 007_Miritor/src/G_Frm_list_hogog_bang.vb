@@ -26,7 +26,7 @@ Public Class G_Frm_list_hogog_bang
         If DataGridView2.Rows.Count > 0 Then
             For dgcount As Integer = 0 To DataGridView2.Rows.Count - 1
                 Try
-                    objDbfunctions.FunQry(" update p_M_Mohasebe_Hogog set noe ='0'  where  code_p=N'" & Replace(Trim(DataGridView2.Rows(dgcount).Cells(0).Value.ToString), "'", "''") & "' and code_estakhdam=" & Val(te1.Text) & " and sal_jari=" & Val(t1.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " ", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry(" update p_M_Mohasebe_Hogog set noe ='0'  where  code_p=N'" & Replace(Trim(DataGridView2.Rows(dgcount).Cells(0).Value.ToString), "'", "''") & "'" & If(Val(te1.Text) > 0, " and code_estakhdam=" & Val(te1.Text), "") & " and sal_jari=" & Val(t1.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " ", ClsFunction.DataType.DataTable)
 
                 Catch ex As Exception
                 End Try
@@ -622,6 +622,9 @@ Public Class G_Frm_list_hogog_bang
         rpt.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
 
