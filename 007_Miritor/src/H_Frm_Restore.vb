@@ -3,7 +3,7 @@ Public Class H_Frm_Restore
     Private patch As String
     Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.InitialDirectory = Trim(TextBoxX2.Text)
+        OpenFileDialog1.InitialDirectory = If(Trim(TextBoxX1.Text) = "", Trim(TextBoxX2.Text), Path.GetDirectoryName(Trim(TextBoxX2.Text)))
         With OpenFileDialog1
             .Filter = "Backup files (*.bak)|*.bak|All files (*.*)|*.*"
             .FilterIndex = 1
@@ -50,21 +50,26 @@ Public Class H_Frm_Restore
             ' database.
             cmd.CommandText = "Use Master;ALTER DATABASE Chekad SET SINGLE_USER with ROLLBACK IMMEDIATE;RESTORE DATABASE Chekad  FROM DISK= @path with REPLACE;ALTER DATABASE Chekad SET MULTI_USER"
             ' The path is passed as a parameter rather than spliced into the SQL text.
-            cmd.Parameters.AddWithValue("@path", OpenFileDialog1.FileName)
+            cmd.Parameters.AddWithValue("@path", patch)
             cmd.ExecuteNonQuery()
             Pmsgbox.ShowMessage(1, "بازيابي نسخه  پشتيبان انجام شد", "پيغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Me.Dispose()
         Catch ex As Exception
+            Try
+                Dim resetCmd As New SqlClient.SqlCommand("Use Master;ALTER DATABASE Chekad SET MULTI_USER", ClsFunction.setcon())
+                resetCmd.ExecuteNonQuery()
+            Catch
+            End Try
             Pmsgbox.ShowMessage(1, "شبکه به پايگاه داده دسترسي ندارد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
-        ' Runs after both success and failure so the shared connection reconnects to the restored
-        ' Chekad; any error here is ignored.
+        ' Runs after both success and failure so the shared connection reconnects to the database
+        ' its connection string names; any error here is reported.
         Try
-            Fensaro.set_data.con.ChangeDatabase("Chekad")
             Fensaro.set_data.con.Close()
             Fensaro.set_data.con.Open()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, "شبکه به پايگاه داده دسترسي ندارد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
