@@ -2,7 +2,7 @@ Public Class H_Frm_backup
     Dim patch As String = ""
     Dim dt As New DataTable
     Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
-        SaveFileDialog1.InitialDirectory = Trim(TextBoxX2.Text)
+        SaveFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(patch)
         SaveFileDialog1.FileName = Trim(TextBoxX1.Text)
         With SaveFileDialog1
             .Filter = "Backup files (*.bak)|*.bak|All files (*.*)|*.*"
@@ -39,16 +39,10 @@ Public Class H_Frm_backup
             Exit Sub
         End If
         Try
-            Try
-                ' Removes whatever file the dialog last chose. Any failure is ignored, including
-                ' an empty name when the dialog was never opened.
-                Kill(SaveFileDialog1.FileName)
-            Catch ex As Exception
-            End Try
-
             ' Quotes in the path are doubled so it stays one SQL string literal. The database
             ' server writes the file, so the path is resolved on the server's machine.
-            objDbfunctions.FunQry("Backup Database Chekad to Disk='" & Replace(patch, "'", "''") & "'", ClsFunction.DataType.DataTable)
+            ' INIT replaces any earlier backup sets in the target file.
+            objDbfunctions.FunQry("Backup Database Chekad to Disk='" & Replace(patch, "'", "''") & "' WITH INIT", ClsFunction.DataType.DataTable)
 
             Pmsgbox.ShowMessage(1, "تهيه نسخه  پشتيبان انجام شد", "پيغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
             ' Closes the form only on success. After a failure it stays open for a retry.
