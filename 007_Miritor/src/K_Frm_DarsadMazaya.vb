@@ -40,6 +40,11 @@ Public Class K_Frm_DarsadMazaya
 
         ''------------------------------------------------
         s1 = ""
+        If t1.Enabled = False Then
+            t1.Enabled = True
+            editToolStripButton.Enabled = True
+            NewToolStripButton.Enabled = True
+        End If
         dg_show_reshte()
         Try
             DataGridView1.CurrentRow.Selected = False
@@ -267,10 +272,10 @@ Public Class K_Frm_DarsadMazaya
     End Sub
 
     Private Sub Form_Estekhtam_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The table is created on every load. Id has no identity, so sabt_reshte assigns ids
+        ' The table is created on load when it does not exist yet. Id has no identity, so sabt_reshte assigns ids
         ' itself. DateN holds up to 10 characters, matching t2's MaxLength. decimal(5, 2) holds at
         ' most 999.99, and t3's key rules keep entries at or below 100.
-        objDbfunctions.FunQry(" CREATE TABLE [dbo].[P_Ka_MazayaDarsad](" & vbTab & "[Id] [int] NOT NULL, [NameMazaya] [nvarchar](50) NOT NULL," & vbTab & "[DateN] [nvarchar](10) NOT NULL," & vbTab & "[Darsad] decimal(5, 2)  NULL, CONSTRAINT [PK_P_Ka_MazayaDarsad] PRIMARY KEY CLUSTERED (" & vbTab & "[Id] ASC )WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, OPTIMIZE_FOR_SEQUENTIAL_KEY = OFF) ON [PRIMARY]) ON [PRIMARY] ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" IF OBJECT_ID(N'[dbo].[P_Ka_MazayaDarsad]', N'U') IS NULL CREATE TABLE [dbo].[P_Ka_MazayaDarsad](" & vbTab & "[Id] [int] NOT NULL, [NameMazaya] [nvarchar](50) NOT NULL," & vbTab & "[DateN] [nvarchar](10) NOT NULL," & vbTab & "[Darsad] decimal(5, 2)  NULL, CONSTRAINT [PK_P_Ka_MazayaDarsad] PRIMARY KEY CLUSTERED (" & vbTab & "[Id] ASC )WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, OPTIMIZE_FOR_SEQUENTIAL_KEY = OFF) ON [PRIMARY]) ON [PRIMARY] ", ClsFunction.DataType.DataTable)
 
 
         editToolStripButton.Visible = False
@@ -337,7 +342,7 @@ Public Class K_Frm_DarsadMazaya
 
         ' Backspace is never blocked by this rule. With one digit before the point the text stops
         ' at four characters, so "5.2" plus "5" gives 5.25 but a further digit is refused.
-        If e.KeyChar.ToString <> ChrW(8) And ((t3.Text.Trim + e.KeyChar).Length > A + 4 And A = 2 Or (t3.Text.Trim + e.KeyChar).Length > A + 3 And A = 1) Then e.Handled = True
+        If e.KeyChar.ToString <> ChrW(8) And ((t3.Text.Trim + e.KeyChar).Length > A + 3 And A = 2 Or (t3.Text.Trim + e.KeyChar).Length > A + 3 And A = 1) Then e.Handled = True
 
     End Sub
 
