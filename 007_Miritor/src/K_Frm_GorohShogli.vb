@@ -41,6 +41,9 @@ Public Class K_Frm_GorohShogli
         Idr = 0
         TextBox3.Clear()
         s1 = ""
+        t1.Enabled = True
+        NewToolStripButton.Enabled = True
+        editToolStripButton.Enabled = True
 
         dg_show_reshte()
 
@@ -67,7 +70,7 @@ Public Class K_Frm_GorohShogli
 
         If IsDate(shamsi_to_miliadi.tabdil(t2.Text)) = False Then
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
-            t1.Focus()
+            t2.Focus()
             Exit Sub
         End If
         If Trim(t3.Text) = "" Then
