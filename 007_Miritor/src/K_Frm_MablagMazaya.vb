@@ -43,6 +43,9 @@ Public Class K_Frm_MablagMazaya
         ' Resetting Idr makes the next save an insert.
         Idr = 0
         TextBox3.Clear()
+        t1.Enabled = True
+        NewToolStripButton.Enabled = True
+        editToolStripButton.Enabled = True
 
         s1 = ""
         dg_show_reshte()
@@ -276,10 +279,10 @@ Public Class K_Frm_MablagMazaya
     ''' Handles Load despite the name, so the table exists before the first grid query.
     ''' </summary>
     Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Runs on every Load with no existence check. Id is a plain int key, not an identity, so
+        ' Runs on every Load and creates the table only when it does not exist. Id is a plain int key, not an identity, so
         ' sabt_reshte must assign it. DateN holds 10 characters, matching t2.MaxLength. NameMazaya
         ' holds 50.
-        objDbfunctions.FunQry(" CREATE TABLE [dbo].[P_Ka_MazayaMab](" & _
+        objDbfunctions.FunQry(" IF OBJECT_ID(N'[dbo].[P_Ka_MazayaMab]', N'U') IS NULL CREATE TABLE [dbo].[P_Ka_MazayaMab](" & _
                              vbTab & "[Id] [int] NOT NULL, " & _
                              "[NameMazaya] [nvarchar](50) NOT NULL," & _
                              vbTab & "[DateN] [nvarchar](10) NOT NULL," & _
