@@ -11,7 +11,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
     ''' Shows the bonus voucher for the employment code, year and month on the form. If a voucher is
     ''' already saved under the matching key, its lines are loaded. Otherwise a bonus debit, a tax
     ''' credit and net-pay credits per account are built. Then totals and button states are set. Any
-    ''' exception ends the method silently, so grids and fields can be left partly filled.
+    ''' exception ends the method with an error message, so grids and fields can be left partly filled.
     ''' </summary>
     Private Sub db_showEydi()
         Dim g, h As Double
@@ -40,8 +40,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
             DT_EYDI = objDbfunctions.FunQry("SELECT        SUM(p_M_Mohasebe_Eydi.KhalasPay) AS KhalasPay, p_ep_hasab.code_ghp as code_g , p_ep_hasab.code_khp as code_k , p_ep_hasab.code_mhp as code_m , p_ep_hasab.code_thp as code_t, p_ep_hasab.code_t2hp as code_t2,    p_ep_hasab.code_V1hp as code_v1, p_ep_hasab.code_V2hp as code_v2, '' AS code_hv, '' AS name_hv, '' AS code_h,0 as code_m1,0 as code_m2,0 as code_m3 FROM            p_M_Mohasebe_Eydi INNER JOIN    p_ep_hasab ON p_M_Mohasebe_Eydi.code_p = p_ep_hasab.code_p  WHERE        (p_M_Mohasebe_Eydi.KhalasPay > '0')   and p_M_Mohasebe_Eydi. Id In (select Id from p_M_Mohasebe_EydiSarbarg  where  code_estakhdam='" & CType(t1, TextBox).Text.Trim.Replace("'", "''") & "' and sal_jari='" & CType(t3, TextBox).Text.Trim.Replace("'", "''") & "' and mah_jari='" & CType(c2, ComboBox).SelectedIndex + 1 & "' and sabt ='1')   GROUP BY p_ep_hasab.code_ghp, p_ep_hasab.code_khp, p_ep_hasab.code_mhp, p_ep_hasab.code_thp, p_ep_hasab.code_t2hp, p_ep_hasab.code_V1hp, p_ep_hasab.code_V2hp ", ClsFunction.DataType.DataTable)
             If DT_EYDI.Rows.Count > 0 Then
                 ' Each grouped account gets its display code and name. If a lookup throws, the
-                ' catch keeps code_h3 and name_h3 as far as they got, possibly empty, and the row
-                ' is still used.
+                ' error is passed on and ends the method.
                 For K3 = 0 To DT_EYDI.Rows.Count - 1
                     code_h3 = ""
                     name_h3 = ""
@@ -61,7 +60,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
                     DT_EYDI.Rows(K3)("code_hv") = code_h3
                     DT_EYDI.Rows(K3)("name_hv") = name_h3
@@ -116,7 +115,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
                     dt.Rows(R)("code_hv") = code_h
                     dt.Rows(R)("name_hv") = name_h
@@ -165,7 +164,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
                                 End If
                             Catch ex As Exception
-
+                                If Val(dt_mohasebeEydi.Rows(0)(0).ToString.Trim) > 0 Then Throw
                             End Try
                             DT_EYDI2.Rows(K2)("code_hv") = code_h2
                             DT_EYDI2.Rows(K2)("name_hv") = name_h2
@@ -209,7 +208,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
                                 End If
                             Catch ex As Exception
-
+                                If Val(dt_Sabtdaramadi.Rows(0)(0).ToString.Trim) > 0 Then Throw
                             End Try
                             DT_EYDI2.Rows(K1)("code_hv") = code_h4
                             DT_EYDI2.Rows(K1)("name_hv") = name_h4
@@ -291,6 +290,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
                 ToolStripButton11.Enabled = False
             End If
         Catch ex As Exception
+            If testsabtk = False Then Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
