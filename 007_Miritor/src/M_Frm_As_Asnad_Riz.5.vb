@@ -76,10 +76,9 @@ Partial Class M_Frm_As_Asnad_Riz
                             ClsFunction.DataType.string)
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
-                    ' Written even when a lookup failed. A failed first query leaves empty
-                    ' strings. A failed linked query leaves only the main code and name.
+                    ' A failed lookup is passed on and ends the method.
                     td.Rows(ii).Item("code_h") = aa
                     td.Rows(ii).Item("name_h") = bb
                 Next
@@ -141,7 +140,7 @@ Partial Class M_Frm_As_Asnad_Riz
                             ClsFunction.DataType.string)
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
                     d.Rows(ii).Item("code_hv") = aa
                     d.Rows(ii).Item("name_hv") = bb
@@ -154,7 +153,7 @@ Partial Class M_Frm_As_Asnad_Riz
                     ' Warnings are shown only while testsabtk is False.
                     If testsabtk = False Then Pmsgbox.ShowMessage(1, "برای ماه فوق ماموریت محاسبه نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Else
-                    If testsabtk = False And d.Rows.Count > 0 Then Pmsgbox.ShowMessage(1, "برای ماه فوق سند ثبت شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    If testsabtk = False Then Pmsgbox.ShowMessage(1, "برای ماه فوق سند ثبت شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End If
                 t1.Focus()
                 Exit Sub
@@ -230,7 +229,7 @@ Partial Class M_Frm_As_Asnad_Riz
 
 
         Catch ex As Exception
-
+            If testsabtk = False Then Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 End Class
