@@ -110,9 +110,11 @@ Partial Public Class M_Frm_As_Asnad_Riz
                         e = e & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & CStr(Val(dt.Rows(x).Item("code_v1").ToString)) & "' and code_m='" & CStr(Val(dt.Rows(x).Item("code_v2").ToString)) & "' and code_m1='" & CStr(Val(dt.Rows(x).Item("code_m1").ToString)) & "' and code_m2='" & CStr(Val(dt.Rows(x).Item("code_m2").ToString)) & "' and code_m3='" & CStr(Val(dt.Rows(x).Item("code_m3").ToString)) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.String)
                     End If
                 Catch ex As Exception
+                    If Not testsabtk Then Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
-                ' Any exception in the lookups is swallowed. The row then keeps whatever code and
-                ' name were built before the failure, possibly empty.
+                ' Any exception in the lookups stops the build, and ToolStripButton10 stays
+                ' disabled.
                 dt.Rows(x).Item("code_hv") = j
                 dt.Rows(x).Item("name_hv") = e
 
@@ -152,6 +154,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
         End If
 
         Dim dt1 As New DataTable
+        Dim err1 As String = ""
         ' Because of TOP (1), only the first item named as payroll rounding is used. The left join
         ' keeps that item even when it has no matching detail account.
         dt1 = objDbfunctions.FunQry("SELECT        TOP (1)serch_hasab_vabaste.code_hv, serch_hasab_vabaste.name_hv, p_av_moarefi_mazaya.code_g, p_av_moarefi_mazaya.code_k, p_av_moarefi_mazaya.code_m,  p_av_moarefi_mazaya.code_t, p_av_moarefi_mazaya.code_t2, p_av_moarefi_mazaya.code_v1, p_av_moarefi_mazaya.code_v2, p_av_moarefi_mazaya.code_m1, p_av_moarefi_mazaya.code_m2, p_av_moarefi_mazaya.code_m3, '' as code_h  FROM            p_av_moarefi_mazaya LEFT OUTER JOIN   serch_hasab_vabaste ON p_av_moarefi_mazaya.code_a = serch_hasab_vabaste.code_a AND p_av_moarefi_mazaya.code_sh = serch_hasab_vabaste.code_sh AND    p_av_moarefi_mazaya.code_b = serch_hasab_vabaste.code_b AND p_av_moarefi_mazaya.code_da = " & _
@@ -176,6 +179,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
 
                 Catch ex As Exception
+                    err1 = ex.Message
                 End Try
                 dt1.Rows(x).Item("code_hv") = j
                 dt1.Rows(x).Item("name_hv") = e
@@ -195,6 +199,13 @@ Partial Public Class M_Frm_As_Asnad_Riz
         ' non-zero and no voucher number is loaded. A saved voucher already carries its own lines,
         ' so adding this line again would count the amount twice.
         If dt1.Rows.Count > 0 And kol <> 0 And Val(t5.Text) = 0 Then
+            ' A rounding line whose account lookup failed stops the build.
+            If err1 <> "" Then
+                If Not testsabtk Then Pmsgbox.ShowMessage(1, err1, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                DataGridView1.Rows.Clear()
+                DataGridView2.Rows.Clear()
+                Exit Sub
+            End If
             ' A positive total goes to the debit column and a negative one to credit, both as
             ' absolute values. Math.Round rounds halves to even by default, so 2.5 gives 2 and 3.5
             ' gives 4.
