@@ -122,10 +122,10 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
 
 
                     ' A cost-centre row is added only when all of these hold: the fiscal year is
-                    ' above 1399, NoeMali is 1, code_g (cell 4) is 8, and the row has a group
+                    ' above 1398, NoeMali is 1, code_g (cell 4) is 8, and the row has a group
                     ' (cell 9 > 0). It reuses r from the sanad2 insert above, so both rows carry
                     ' the same row number.
-                    If set_data.salsalmali > 1399 And set_narmafzar.NoeMali = 1 And Val(My.Forms.M_Frm_As_Asnad_Riz.DataGridView2.Rows(j).Cells(4).Value.ToString) = 8 And Val(My.Forms.M_Frm_As_Asnad_Riz.DataGridView2.Rows(j).Cells(9).Value.ToString) > 0 Then
+                    If set_data.salsalmali > 1398 And set_narmafzar.NoeMali = 1 And Val(My.Forms.M_Frm_As_Asnad_Riz.DataGridView2.Rows(j).Cells(4).Value.ToString) = 8 And Val(My.Forms.M_Frm_As_Asnad_Riz.DataGridView2.Rows(j).Cells(9).Value.ToString) > 0 Then
                         Dim mab As Double
                         ' Any failure in this block is ignored, so the sanad2 row above stays
                         ' inserted without its cost-centre row.
