@@ -211,7 +211,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         Try
             com_sanad2_insert_mahalie.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         End Try
         If Val(Form_P_Pardakhte_Maliat.t10.Text) > 0 And Form_P_Pardakhte_Maliat.control_shomare_chek = True Then
             Dim com_moror_dasta_Chek As New System.Data.SqlClient.SqlCommand
@@ -249,7 +249,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
             Try
                 com_moror_dasta_Chek.ExecuteNonQuery()
             Catch ex As Exception
-
+                Throw
             End Try
         End If
         ' Stores the voucher number on the payment record identified by t1 within the current
