@@ -168,7 +168,8 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                                     "    p_shobe.code_g, p_shobe.code_k, p_shobe.code_m, p_shobe.code_t, p_shobe.code_t2, p_shobe.code_v1, p_shobe.code_v2 FROM            p_av_moarefi_kosorat INNER JOIN  " & _
                                 " p_sazeman ON p_av_moarefi_kosorat.code_a = p_sazeman.code_a AND p_av_moarefi_kosorat.code_sh = p_sazeman.code_sh AND   p_av_moarefi_kosorat.code_b = p_sazeman.code_b AND p_av_moarefi_kosorat.code_da = p_sazeman.code_da AND p_av_moarefi_kosorat.code_dy = p_sazeman.code_dy AND     p_av_moarefi_kosorat.code_sazeman = p_sazeman.code_sazeman INNER JOIN   " & _
                                 " p_shobe ON p_sazeman.code_a = p_shobe.code_a AND p_sazeman.code_sh = p_shobe.code_sh AND p_sazeman.code_b = p_shobe.code_b AND     p_sazeman.code_da = p_shobe.code_da AND p_sazeman.code_dy = p_shobe.code_dy AND p_sazeman.code_shobe = p_shobe.code_shobe WHERE        (p_av_moarefi_kosorat.name_kosorat = N'سپرده بر حقوق' or p_av_moarefi_kosorat.name_kosorat = N'پس انداز' " & _
-                                        ") ORDER BY p_av_moarefi_kosorat.name_kosorat", ClsFunction.DataType.DataTable)
+                                        ") and p_av_moarefi_kosorat.code_a='" & code_a & "'  and p_av_moarefi_kosorat.code_sh='" & code_sh & "' and p_av_moarefi_kosorat.code_b='" & code_b & "' and p_av_moarefi_kosorat.code_da='" & code_da & "' and p_av_moarefi_kosorat.code_dy='" & code_dy & "' " & _
+                                        " ORDER BY p_av_moarefi_kosorat.name_kosorat", ClsFunction.DataType.DataTable)
             If dt_bd.Rows.Count > 0 Then
                 Dim cm44 As New SqlClient.SqlCommand
                 cm44.Connection = ClsFunction.setcon()
@@ -433,12 +434,13 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         cm4.Parameters.AddWithValue("@code_b", code_b)
         cm4.Parameters.AddWithValue("@code_da", code_da)
         cm4.Parameters.AddWithValue("@code_dy", code_dy)
-        ' An exception here is caught and dropped; the cheque update and the sh_sanad stamp below
-        ' still run.
+        ' An exception here is shown and the sub exits; the cheque update and the sh_sanad stamp
+        ' below do not run.
         Try
             cm4.ExecuteNonQuery()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         ' This is the same condition as the cheque fields on the credit line, so keep both in
         ' step.
@@ -469,7 +471,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 cm5.ExecuteNonQuery()
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
         'update code sanad dar hokmhayte pardakhte hogogh
