@@ -254,11 +254,12 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         com_sanadGnr.Parameters.AddWithValue("@code_da", set_data.code_da)
         com_sanadGnr.Parameters.AddWithValue("@code_dy", set_data.code_dy)
 
-        ' An error from this insert is discarded, and the cheque update and stamping below run
-        ' regardless.
+        ' An error from this insert is passed on, so the cheque update and stamping below do not
+        ' run.
         Try
             com_sanadGnr.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         End Try
         ' Uses the same condition as the cheque fields, so the register changes only when the
         ' voucher line carries the cheque. The row is matched on the paying account codes and the
@@ -288,14 +289,14 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
             Try
                 com_mdc.ExecuteNonQuery()
             Catch ex As Exception
-
+                Throw
             End Try
         End If
 
         For i = 0 To dtGnr.Rows.Count - 1
 
-            ' With As New, each name gets its own empty table, so a failed query below leaves
-            ' Rows.Count at 0 and the employee is skipped.
+            ' With As New, each name gets its own empty table, so a query below that returns no
+            ' rows leaves Rows.Count at 0 and the employee is skipped.
             Dim dtMzya, dtMzyaH As New DataTable
             Dim sqlMazya As String = ""
 
@@ -318,6 +319,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 Dim da_mzya As New SqlClient.SqlDataAdapter(com_mzya)
                 da_mzya.Fill(dtMzya)
             Catch ex As Exception
+                Throw
             End Try
 
             Try
@@ -332,7 +334,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                                        , ClsFunction.DataType.DataTable)
 
             Catch ex As Exception
-
+                If dtMzya.Rows.Count > 0 Then Throw
             End Try
 
             Dim gg, kk, mm, tt, t2, goroh, zirgoroh, m1, m2, m3 As String
@@ -350,10 +352,9 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 m1 = Val(dtMzyaH.Rows(0).Item(7).ToString)
                 m2 = Val(dtMzyaH.Rows(0).Item(8).ToString)
                 m3 = Val(dtMzyaH.Rows(0).Item(9).ToString)
-                Dim monbde As Integer = 0
-                ' monbde is Integer, so the Double sum is converted on assignment. A total above
-                ' 2,147,483,647 raises OverflowException, which is not caught here and stops the
-                ' method before the payment is stamped.
+                Dim monbde As Long = 0
+                ' monbde is Long, so the Double sum is converted on assignment and large totals
+                ' fit.
                 monbde = Math.Round(Val(dtGnr.Rows(i).Item("mabalg_joze").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("azafekari").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("mamoriat").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("jime").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("eidi").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("PayanKar").ToString), 0) + Math.Round(Val(dtGnr.Rows(i).Item("refahi").ToString), 0)
 
                 Dim com_sanad2_zir_As_Pardakht_HogogM As New SqlClient.SqlCommand
@@ -446,7 +447,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                     com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_m3", 0)
                 End Try
                 ' Only a positive total posts the benefit debit. A negative total posts nothing
-                ' here, yet the employee-side line below still runs for any nonzero total.
+                ' here, and the employee-side line below is skipped as well.
                 If monbde > 0 Then
                     com_sanad2_zir_As_Pardakht_HogogM.ExecuteNonQuery()
                 End If
@@ -547,7 +548,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 com2.Parameters.AddWithValue("@code_b", set_data.code_b)
                 com2.Parameters.AddWithValue("@code_da", set_data.code_da)
                 com2.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-                If mbd2 <> 0 Then
+                If mbd2 > 0 Then
                     com2.ExecuteNonQuery()
                 End If
             End If
