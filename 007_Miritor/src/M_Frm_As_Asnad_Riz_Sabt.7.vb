@@ -182,6 +182,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         Try
             command_save_sanad_bass.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         End Try
         If Val(M_Frm_As_Pardakht_alalhasab.t11.Text) > 0 And M_Frm_As_Pardakht_alalhasab.control_shomare_chek = True Then
             Dim com_chek As New SqlClient.SqlCommand
