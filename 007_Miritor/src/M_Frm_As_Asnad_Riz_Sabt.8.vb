@@ -95,7 +95,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         Dim dt_h_m As New DataTable
         ' Column 0 is name_m and column 1 is code_boje; both are used below for the cost-centre
         ' code and name.
-        dt_h_m = FunQryParam(" select name_m,code_boje from zirgroh_vabaste where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and  salmali=@salmali  and  code_groh=@code_groh and  code_m=@code_m and   code_m1=@code_m1  and   code_m2=@code_m2  and   code_m3=@code_m3", New SqlParameter("@salmali", CStr(set_data.id_salmali)), New SqlParameter("@code_groh", CStr(D_Frm_Av_Vam_Fardi.gv1)), New SqlParameter("@code_m", CStr(D_Frm_Av_Vam_Fardi.zv1)), New SqlParameter("@code_m1", CStr(D_Frm_Av_Vam_Fardi.m11)), New SqlParameter("@code_m2", CStr(D_Frm_Av_Vam_Fardi.m12)), New SqlParameter("@code_m3", CStr(D_Frm_Av_Vam_Fardi.m31)))
+        dt_h_m = FunQryParam(" select name_m,code_boje from zirgroh_vabaste where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and  salmali=@salmali  and  code_groh=@code_groh and  code_m=@code_m and   code_m1=@code_m1  and   code_m2=@code_m2  and   code_m3=@code_m3", New SqlParameter("@salmali", CStr(set_data.id_salmali)), New SqlParameter("@code_groh", CStr(D_Frm_Av_Vam_Fardi.gv1)), New SqlParameter("@code_m", CStr(D_Frm_Av_Vam_Fardi.zv1)), New SqlParameter("@code_m1", CStr(D_Frm_Av_Vam_Fardi.m11)), New SqlParameter("@code_m2", CStr(D_Frm_Av_Vam_Fardi.m21)), New SqlParameter("@code_m3", CStr(D_Frm_Av_Vam_Fardi.m31)))
         ' With gv1 set and a matching row, the cost-centre code is the account code followed by
         ' code_boje. When code_boje is blank, it is followed by gv1 and zv1 run together instead
         ' (gv1 3 and zv1 12 give the suffix "312"). Otherwise it is the bare account code with an
@@ -281,7 +281,7 @@ b:      cmd_sanad2_BAnk.Parameters.AddWithValue("@code_h_m", "")
             cmd_chek.Parameters.AddWithValue("@code_k_dar", D_Frm_Av_Vam_Fardi.k1)
             cmd_chek.Parameters.AddWithValue("@code_m_dar", D_Frm_Av_Vam_Fardi.m1)
             cmd_chek.Parameters.AddWithValue("@code_t_dar", D_Frm_Av_Vam_Fardi.t11)
-            cmd_chek.Parameters.AddWithValue("@code_t2_dar", D_Frm_Av_Vam_Fardi.t12)
+            cmd_chek.Parameters.AddWithValue("@code_t2_dar", D_Frm_Av_Vam_Fardi.t21)
             cmd_chek.Parameters.AddWithValue("@code_goroh_d", D_Frm_Av_Vam_Fardi.gv1)
             cmd_chek.Parameters.AddWithValue("@code_zirgoroh_d", D_Frm_Av_Vam_Fardi.zv1)
             cmd_chek.Parameters.AddWithValue("@vazeat", "1")
