@@ -53,6 +53,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Dim LCTMP As Globalization.CultureInfo
             LCTMP = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+            Try
             Dim AppExl As New Microsoft.Office.Interop.Excel.ApplicationClass()
             Dim wbkExl As Microsoft.Office.Interop.Excel.Workbook
 
@@ -69,7 +70,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Sheets.cells(3, 1) = shhesab
             Sheets.cells(3, 3) = (j)
             Sheets.cells(3, 5) = ("D")
-            If NoeMali <> 3 Then
+            If NoeMali = 3 Then
                 Sheets.cells(3, 7) = "حقوق " & Trim(set_name_mah(c1.SelectedIndex + 1).ToString) & " دهیاری"
             Else
                 Sheets.cells(3, 7) = "حقوق " & Trim(set_name_mah(c1.SelectedIndex + 1).ToString) & " شهرداری"
@@ -87,7 +88,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             AppExl.Columns.AutoFit()
             AppExl.Rows.AutoFit()
             AppExl.Visible = True
+            Finally
             System.Threading.Thread.CurrentThread.CurrentCulture = LCTMP
+            End Try
         End If
     End Sub
 
