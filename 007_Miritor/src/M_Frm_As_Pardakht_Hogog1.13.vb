@@ -4,7 +4,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
     ''' <summary>
     ''' Checks the bank and every employee's account before touching the file system, then writes
-    ''' the transfer file. Any exception is swallowed by the outer Catch, so a failure shows no
+    ''' the transfer file. Any exception is caught by the outer Catch, which shows its
     ''' message.
     ''' </summary>
     Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
@@ -131,11 +131,11 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                     sw.Flush()
                     sw.Close()
                 Next
+
+                PmsgBox.ShowMessage(1, "تهیه دیسکت بانک انجام شد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
-
-            PmsgBox.ShowMessage(1, "تهیه دیسکت بانک انجام شد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Catch ex As Exception
-
+            PmsgBox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
