@@ -139,9 +139,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
         If Not ToolStripButton15.Enabled Then Exit Sub
         edit_mod = False
 
-        ' t3 is left as a single space. Val gives 0, so ToolStripButton7/8/3 are disabled. The
-        ' text is still not empty, so set_sabt also disables c3, c1 and t6.
-        t3.Text = " "
+        ' t3 is cleared. Val gives 0, so ToolStripButton7/8/3 are disabled. The text is empty,
+        ' so only the t8 amount decides whether set_sabt disables c3, c1 and t6.
+        t3.Text = ""
         t1.Text = " "
 
         t1.Clear()
