@@ -85,7 +85,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Me.ToolStripButton15.Enabled = True
             reset()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
