@@ -140,9 +140,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
                 For i As Integer = 0 To dt.Rows.Count - 1
                     Dim shomareh_hesab As String = ""
-                    ' Val returns a Double, and storing it in an Integer rounds it. An amount
-                    ' beyond the Integer range, about 2.1 billion, throws instead of printing.
-                    Dim mablag_as As Integer = 0
+                    ' Val returns a Double, and storing it in a Long rounds it. An amount
+                    ' beyond the Long range throws instead of printing.
+                    Dim mablag_as As Long = 0
                     Dim dtrep As New DataTable
                     mablag_as = Val(dt.Rows(i)("mablag_k").ToString)
 
@@ -233,6 +233,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                     rpt.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    rpt.Close()
+                    rpt.Dispose()
                 End If
             End If
         End If
@@ -274,7 +277,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
             For i As Integer = 0 To dt.Rows.Count - 1
                 Dim shomareh_hesab As String = ""
-                Dim mablag_as As Integer = 0
+                Dim mablag_as As Long = 0
                 Dim dtrep As New DataTable
                 mablag_as = Val(dt.Rows(i)("mablag_k").ToString)
 
