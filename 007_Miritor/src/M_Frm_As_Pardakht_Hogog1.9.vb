@@ -58,7 +58,13 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
         End If
         rep.SetParameterValue("tarikh", tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
-        Form_gozaresh.ShowDialog()
+        Try
+            Form_gozaresh.ShowDialog()
+        Finally
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
+        End Try
     End Sub
 
     Private Sub c3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c3.SelectedIndexChanged
