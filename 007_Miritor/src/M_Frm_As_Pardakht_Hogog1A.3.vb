@@ -114,9 +114,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         ' edit mode ends.
         If ToolStripButton15.Enabled = False Then Exit Sub
         edit_mod = False
-        ' This is a single space, not empty: at the end of set_sabt t3.Text <> "" is then true, so
-        ' c3, c1 and t6 end up locked after every reset.
-        t3.Text = " "
+        ' This is empty, so at the end of set_sabt t3.Text <> "" is false and c3, c1 and t6 stay
+        ' open for a new document unless an amount exists.
+        t3.Text = ""
         t1.Text = " "
         ' Clearing t1 makes Val(t1.Text) 0, so set_sabt looks up a header with code 0.
         t1.Clear()
@@ -279,7 +279,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             t6.Enabled = False
         End If
 
-        ' Val(" ") is 0, so after reset these buttons stay off until t3 holds a positive number.
+        ' Val("") is 0, so after reset these buttons stay off until t3 holds a positive number.
         ' ToolStripButton3 always follows ToolStripButton7.
         If Val(t3.Text) > 0 Then
             ToolStripButton7.Enabled = True
