@@ -146,17 +146,17 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         Dim er_n As Boolean = True
         nf = Trim("shr_" & Trim(t6.Text) & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_")
 
-        ds_n = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like '" & Replace(nf, "'", "''") & "%' ", DataType.DataTable)
+        ds_n = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like '" & Replace(nf, "'", "''") & "%' ", DataType.DataTable)
         If ds_n.Rows.Count < 1 Then er_n = False
 
         If er_n = False Then
-            ds_n = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like 'shrEidi_" & Replace(Trim(t6.Text), "'", "''") & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_%' ", DataType.DataTable)
+            ds_n = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like 'shrEidi_" & Replace(Trim(t6.Text), "'", "''") & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_%' ", DataType.DataTable)
             If ds_n.Rows.Count > 0 Then er_n = True
 
         End If
 
         If er_n = False Then
-            ds_n = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like 'shrMat_" & Replace(Trim(t6.Text), "'", "''") & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_%' ", DataType.DataTable)
+            ds_n = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like 'shrMat_" & Replace(Trim(t6.Text), "'", "''") & "_" & set_mah(c1.SelectedIndex + 1).ToString & "_%' ", DataType.DataTable)
             If ds_n.Rows.Count > 0 Then er_n = True
 
         End If
