@@ -83,6 +83,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         rptdoc.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
         Form_gozaresh.CrystalReportViewer1.ReportSource = rptdoc
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rptdoc.Close()
+        rptdoc.Dispose()
     End Sub
 
 
