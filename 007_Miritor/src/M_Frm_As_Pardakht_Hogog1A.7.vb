@@ -26,7 +26,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
             ' Each keyword is tested in turn and a later match overwrites an earlier one, so the
             ' order of these blocks decides the result. For example, a name containing "توسعه
-            ' صادرات" also contains "صادرات" and ends as "صادرات".
+            ' صادرات" also contains "صادرات", so the "صادرات" test skips such names.
             If InStr(title_sazman, "انصار") > 0 Then
 
                 title_name = "انصار"
@@ -105,14 +105,14 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                 title_name = "ملی"
 
             End If
-            If InStr(title_sazman, "پاریان") > 0 Then
+            If InStr(title_sazman, "پارسیان") > 0 Then
 
-                title_name = "پاریان"
+                title_name = "پارسیان"
 
             End If
-            If InStr(title_sazman, "پسارگاد") > 0 Then
+            If InStr(title_sazman, "پاسارگاد") > 0 Then
 
-                title_name = "پسارگاد"
+                title_name = "پاسارگاد"
             End If
             If InStr(title_sazman, "پست") > 0 Then
 
@@ -122,7 +122,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
                 title_name = "رفاه"
             End If
-            If InStr(title_sazman, "صادرات") > 0 Then
+            If InStr(title_sazman, "صادرات") > 0 AndAlso InStr(title_sazman, "توسعه صادرات") = 0 Then
 
                 title_name = "صادرات"
 
