@@ -114,8 +114,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             End If
 
             Dim oldCI As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
-            ' Excel interop runs under the en-US culture from this point on.
+            ' Excel interop runs under the en-US culture until the sheet has been filled and shown, or
+            ' has failed.
             Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+            Try
 
             Dim myExcel As Excel.Application = New Excel.Application
             myExcel.Workbooks.Open(set_data.buffer & "\PostBank.xlt")
@@ -151,6 +153,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             myExcel.Rows.AutoFit()
 
             myExcel.Visible = True
+            Finally
+            Thread.CurrentThread.CurrentCulture = oldCI
+            End Try
         End If
     End Sub
 
