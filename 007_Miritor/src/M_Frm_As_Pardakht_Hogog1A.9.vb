@@ -58,9 +58,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
 
 
-            ' The header count and total come from this query over the view rows, not from the
-            ' grouped rows in dt1.
-            dt3 = objDbfunctions.FunQry("SELECT    count( code_p), sum( azafekari+ mamoriat+ jime+ eidi+ mabalg_joze+PayanKar+refahi) as mablag_k FROM   p_As_Pardakht_Hogog_show  where     code='" & Val(t1.Text) & "' and    sal='" & Val(t6.Text) & " ' and   mah='" & Val(c1.SelectedIndex + 1) & " ' and  salmali='" & id_salmali & " '       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'     ", ClsFunction.DataType.DataTable)
+            ' The header count and total come from this query over the view rows, grouped the
+            ' same way as the rows in dt1.
+            dt3 = objDbfunctions.FunQry("SELECT    count( code_p), sum( mablag_k) as mablag_k FROM (SELECT code_p, azafekari+ mamoriat+ jime+ eidi+ mabalg_joze+PayanKar+refahi as mablag_k FROM   p_As_Pardakht_Hogog_show  where     code='" & Val(t1.Text) & "' and    sal='" & Val(t6.Text) & " ' and   mah='" & Val(c1.SelectedIndex + 1) & " ' and  salmali='" & id_salmali & " '       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    GROUP BY code_p,name_p,family_p,code_h,name_h,code_g,code_k,code_m,code_t,azafekari,mamoriat,jime,eidi,mabalg_joze,code_t2,PayanKar,refahi ) as g ", ClsFunction.DataType.DataTable)
             fi = New FolderBrowserDialog
             If fi.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Try
@@ -110,14 +110,15 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                     End If
                     ' Each line is the account number, a space, then the amount. mab is an
                     ' Integer, so an amount above 2,147,483,647 raises an exception. The outer
-                    ' Catch ends the run with no message.
+                    ' Catch ends the run and shows the error.
                     strFile5.WriteLine(dt5.Rows(0)(0).ToString.Trim + " " + mab.ToString.Trim + "")
                     strFile5.Flush()
                     strFile5.Close()
                 Next
+                Pmsgbox.ShowMessage(1, "تهیه دیسکت بانک انجام شد", "پیغام ", , Windows.Forms.MessageBoxIcon.Information)
             End If
-            Pmsgbox.ShowMessage(1, "تهیه دیسکت بانک انجام شد", "پیغام ", , Windows.Forms.MessageBoxIcon.Information)
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", , Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -142,10 +143,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         ' amount, that month's mission sums and the net eidi amount. Missing parts count as 0
         ' through isnull.
         str = " select code_p ,'' as name_p ,'' as codemeli ,'' as shheshab ,mah_jari as Mah,magdar+"
-        str = str & " isnull((select sum(HazineSafar+MabBaBeytote+MabBedonBeytote)  from p_M_Mamoriyat where code_p=a.code_p     and  sal_jari=a.sal_jari and   mah_jari=a.mah_jari),0)  +isnull((SELECT        p_M_Mohasebe_Eydi.KhalasPay"
+        str = str & " isnull((select sum(HazineSafar+MabBaBeytote+MabBedonBeytote)  from p_M_Mamoriyat where code_p=a.code_p     and  sal_jari=a.sal_jari and   mah_jari=a.mah_jari),0)  +isnull((SELECT        sum(p_M_Mohasebe_Eydi.KhalasPay)"
         str = str & " FROM            p_M_Mohasebe_EydiSarbarg INNER JOIN"
         str = str & "                          p_M_Mohasebe_Eydi ON p_M_Mohasebe_EydiSarbarg.Id = p_M_Mohasebe_Eydi.Id AND p_M_Mohasebe_EydiSarbarg.code_dy = p_M_Mohasebe_Eydi.code_dy AND "
-        str = str & "                          p_M_Mohasebe_EydiSarbarg.code_da = p_M_Mohasebe_Eydi.code_da  where  a.sal_jari=p_M_Mohasebe_EydiSarbarg.sal_jari and p_M_Mohasebe_EydiSarbarg.mah_jari=a.mah_jari and p_M_Mohasebe_Eydi.code_p=a.code_p),0) as mab, code_a, code_sh, code_b, code_da, code_dy,'' as shhesab"
+        str = str & "                          p_M_Mohasebe_EydiSarbarg.code_da = p_M_Mohasebe_Eydi.code_da  where  a.sal_jari=p_M_Mohasebe_EydiSarbarg.sal_jari and p_M_Mohasebe_EydiSarbarg.mah_jari=a.mah_jari and p_M_Mohasebe_Eydi.code_p=a.code_p and p_M_Mohasebe_Eydi.code_dy=a.code_dy and p_M_Mohasebe_Eydi.code_da=a.code_da),0) as mab, code_a, code_sh, code_b, code_da, code_dy,'' as shhesab"
         str = str & " "
         str = str & " ,isnull((select sum(magdar) from p_M_Mohasebe_Moavage_showFu('0','0' ,a.code_estakhdam,a.sal_jari ,a.mah_jari ) where  name_amalkar=N'خالص پرداختی'  and code_p=a.code_p   ),0) as MabM "
         ' MabD is the same seven-part total used in the transfer file, matched by employee,
