@@ -65,6 +65,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
         mab_pay = 0
         mab_gabl_pay = 0
         eidiM = 0
+        eidi_kM = 0
         bime_pay = 0
         bime_pay_k = 0
         maliyat_pay = 0
@@ -78,7 +79,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
         dtfe = New DataTable
         Dim sum_shift As Double = 0
         Dim seporde_pay As Double
-        Dim i As Integer
+        Dim i As Double
         Dim k, l As String
         Dim sbm As Boolean = False
         Dim q As Boolean
@@ -237,7 +238,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
                 m_eydi = Val(dt_eydi.Rows(0).Item(0).ToString)
             End If
 
-            dt = objDbfunctions.FunQry("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_p='" & code_p & " '     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان')  " & k & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("select sum(magdar)  from p_M_Mohasebe_HogogShowKoliFuShow where  code_p='" & code_p & " '     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and  (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان') and(sal_jari<'" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' or  (sal_jari='" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' and   mah_jari<='" & Val(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex) + 1 & " '))  " & k & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 And sbm = True Then
                 maliyat_k = Val(dt.Rows(0).Item(0).ToString)
             End If
@@ -286,7 +287,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
                 ' then reduced by the paid amount.
                 sepordeBarhogog = Val(dt.Rows(0).Item(0).ToString)
             End If
-            dt = objDbfunctions.FunQry("select sum(sepordeBarhogog)  from p_As_Pardakht_Hogog_show where  code_p='" & code_p & " '   " & l & "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and(sal<'" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' or  (sal='" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' and   mah<='" & Val(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex) + 1 & " '))    and code <>'" & Val(M_Frm_As_Pardakht_Hogog1A.t1.Text) & " '  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("select sum(sepordeBarhogog)  from p_As_Pardakht_Hogog_show where  code_p='" & code_p & " '   " & l & "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and(sal<'" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' or  (sal='" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' and   mah<='" & Val(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex) + 1 & " '))    and (cast(salmali as nvarchar(10))+'/' + cast(code as nvarchar(10)))<>'" & set_data.id_salmali.ToString & "/" & Replace(Trim(M_Frm_As_Pardakht_Hogog1A.t1.Text), "'", "''") & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 And sbm = True Then
                 sepordeBarhogog = sepordeBarhogog - Val(dt.Rows(0).Item(0).ToString)
             End If
@@ -405,8 +406,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
             dt = objDbfunctions.FunQry("select sum(HazineSafar+MabBaBeytote+MabBedonBeytote)  from p_M_Mamoriyat where code_p='" & code_p & " '          and( (sal_jari='" & Val(M_Frm_As_Pardakht_Hogog1A.t6.Text) & " ' and   mah_jari<='" & Val(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex) + 1 & " '))  " & k & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 mamoriat_k = mamoriat_k + Val(dt.Rows(0).Item(0).ToString)
-                ' i is declared Integer, so assigning this Double rounds it to whole units, and a
-                ' total above 2,147,483,647 raises an overflow.
+                ' i is declared Double, so the total is kept with its fractional part and full
+                ' range.
                 i = i + Val(dt.Rows(0).Item(0).ToString)
             End If
             dt = objDbfunctions.FunQry(" select sum(mamoriat)  from p_As_Pardakht_Hogog_show where code_p='" & code_p & " '  " & l & "        and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and (cast(salmali as nvarchar(10))+'/' + cast(code as nvarchar(10)))<>'" & set_data.id_salmali.ToString & "/" & Replace(Trim(M_Frm_As_Pardakht_Hogog1A.t1.Text), "'", "''") & "'   ", ClsFunction.DataType.DataTable)
