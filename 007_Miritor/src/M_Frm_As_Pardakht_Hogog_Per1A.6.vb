@@ -175,7 +175,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
     ''' </summary>
     Private Sub DataGridView2_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEndEdit
 
-        ' Any exception ends the handler with no message. Steps after the failing one, including
+        ' Any exception ends the handler with an error message. Steps after the failing one, including
         ' the total refresh, do not run.
         Try
 
@@ -299,6 +299,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
                 M_Frm_As_Pardakht_Hogog1A.t8.Text = x
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
