@@ -135,7 +135,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
         Catch ex As Exception : End Try
 
         Try
-            DataGridView1.CancelEdit()
+            DataGridView2.CancelEdit()
 
         Catch ex As Exception : End Try
     End Sub
@@ -169,7 +169,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
         Try
             ' Columns 0 to 2 are not amounts and 9 is the computed row total, so they are refused
             ' as a source. The Catch covers a grid with no current cell.
-            If Not DataGridView2.CurrentCell.Selected Or DataGridView2.CurrentCell.ColumnIndex < 3 Or DataGridView2.CurrentCell.ColumnIndex = 8 Or DataGridView2.CurrentCell.ColumnIndex = 9 Then
+            If Not DataGridView2.CurrentCell.Selected Or DataGridView2.CurrentCell.ColumnIndex < 3 Or DataGridView2.CurrentCell.ColumnIndex = 9 Then
                 Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) : Exit Sub
             End If
         Catch ex As Exception
