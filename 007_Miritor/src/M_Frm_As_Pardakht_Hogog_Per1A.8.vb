@@ -5,8 +5,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         If (Me.DataGridView2.Rows.Count < 1) Then Exit Sub
+        Dim CultureXls As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         Try
-            Dim CultureXls As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
             Dim ExcelObj As Microsoft.Office.Interop.Excel.ApplicationClass
             Dim i, j As Integer
             ' Excel interop calls can fail under a non-English thread culture, so en-US is set
@@ -40,6 +40,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
             xlSheet = Nothing
             ExcelObj.Visible = True
         Catch ex As Exception
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = CultureXls
         End Try
     End Sub
 
