@@ -112,7 +112,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             dt = objdbfunctions.FunQry("select max(code) from p_As_Pardakht_alalhasab where salmali ='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code<'" & Val(t1.Text) & "'", ClsFunction.DataType.DataTable)
         End If
         If dt.Rows.Count > 0 Then
-            t1.Text = Val(dt.Rows(0).Item(0).ToString)
+            If Val(dt.Rows(0).Item(0).ToString) > 0 Then t1.Text = Val(dt.Rows(0).Item(0).ToString)
         End If
     End Sub
 
