@@ -67,7 +67,7 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             Dim ds As New DataSet1
             Dim i As Integer = 0
             Dim hesab As String = ""
-            Dim mablagcheq As Integer = 0
+            Dim mablagcheq As Decimal = 0
 
             Dim dtp2 As New DataTable
 
