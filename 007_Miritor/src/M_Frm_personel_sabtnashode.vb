@@ -83,7 +83,7 @@ Public Class M_Frm_personel_sabtnashode
         If Trim(TextBoxX4.Text) <> "" Then
             ' Single quotes are doubled so a name containing an apostrophe still forms a valid
             ' filter expression, e.g. O'Neil becomes name_p like '%O''Neil%'.
-            s1 = "   " + ClsFunction.toPersianSQL(" name_p like '%" + Replace(Trim(TextBoxX4.Text), "'", "''") + "%' ")
+            s1 = "   " + ClsFunction.toPersianSQL(" name_p like '%" + EscapeLikeValue(Replace(Trim(TextBoxX4.Text), "'", "''")) + "%' ")
 
         Else
             s1 = ""
@@ -91,6 +91,17 @@ Public Class M_Frm_personel_sabtnashode
 
         dg_show()
     End Sub
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
     Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         ' In this right-to-left form the Right key leaves the grid and returns focus to the search
         ' box.
