@@ -305,6 +305,9 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
                 t19.Focus()
                 Exit Sub
 
+            Else
+                Pmsgbox.ShowMessage(1, ex_sabt.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End If
         End Try
 
