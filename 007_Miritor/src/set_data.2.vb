@@ -19,7 +19,7 @@ Partial Public Class set_data
             ' Blocks until the user closes the dialog.
             SAFrm_salmali.ShowDialog()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
