@@ -40,9 +40,9 @@ Partial Public Class set_data
 
                 Dim ma1 As Integer = 1
 
-                ' The next code_makhfi is one past the highest in p_av_kosorat_khososiat for this
+                ' The next code_makhfi is one past the highest in p_av_mazaya_khososiat for this
                 ' scope, or 1 when that table has no rows here.
-                ds02 = .FunQry(" select max( code_makhfi) from    p_av_kosorat_khososiat where  code_a='" & code_a & "' and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", Fensaro.ClsFunction.DataType.DataTable)
+                ds02 = .FunQry(" select max( code_makhfi) from    p_av_mazaya_khososiat where  code_a='" & code_a & "' and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", Fensaro.ClsFunction.DataType.DataTable)
                 If ds02.Rows.Count > 0 Then
                     ma1 = Val(ds02.Rows(0).Item(0).ToString) + 1
                 End If
