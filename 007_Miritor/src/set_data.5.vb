@@ -145,7 +145,7 @@ Partial Public Class set_data
             objDbfunctions.FunQry("insert into          p_mazaya_estekhdam_hesab(name_mazaya,code_estekhdam,code_t,code_m,code_k,code_g,code_t2,code_v1,code_v2,code_a,code_sh,code_b,code_da,code_dy) select N'حق ماموریت بدون بیتوته' as name_mazaya,'3' as   code_estekhdam,'1' as code_t,'2' as code_m, '1' as code_k, '7' as code_g, '1' as code_t2,'0' as  code_v1, '0' as code_v2,'" & code_a & "' as code_a,'" & code_sh & "' as code_sh,'" & code_b & "' as  code_b,'" & code_da & "' as code_da,'" & code_dy & "' as code_dy  ", DataType.DataTable)
 
             code_av = 1
-            dtab = objDbfunctions.FunQry(" select max( code_makhfi) from    p_av_kosorat_khososiat where  code_a='" & code_a & "' and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", DataType.DataTable)
+            dtab = objDbfunctions.FunQry(" select max( code_makhfi) from    p_av_mazaya_khososiat where  code_a='" & code_a & "' and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", DataType.DataTable)
             If dtab.Rows.Count > 0 Then
                 code_av = Val(dtab.Rows(0).Item(0).ToString) + 1
             End If
