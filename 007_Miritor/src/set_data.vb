@@ -39,9 +39,9 @@ Partial Public Class set_data
         ' the 1402 workbook, 1399 and 1400 use built-in codes, and anything earlier falls to the
         ' separate block further down.
         If sal >= 1402 Then
-            ' Any failure is caught here and nothing is reported. This covers a missing workbook
-            ' or sheet, a missing ACE provider, or an error in either update batch, and whatever
-            ' ran before the failure stays applied.
+            ' Any failure is caught here and its message is shown to the user. This covers a missing workbook
+            ' or sheet or a missing ACE provider (an update batch that fails is kept in FunQry's
+            ' strerr and throws nothing), and whatever ran before the failure stays applied.
             Try
                 Dim dthm As New DataTable
                 Dim dtht As New DataTable
@@ -94,7 +94,7 @@ Partial Public Class set_data
                     objDbfunctions.FunQry(sq, ClsFunction.DataType.DataTable)
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         ElseIf sal = 1401 Then
             ' For 1401 the workbook named 1402.xls is read, and the codes come from columns 2 to 6
@@ -137,7 +137,7 @@ Partial Public Class set_data
                     objDbfunctions.FunQry(sq, ClsFunction.DataType.DataTable)
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
 
         ElseIf sal >= 1399 Then
