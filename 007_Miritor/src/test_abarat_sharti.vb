@@ -21,7 +21,7 @@ Public Class test_abarat_sharti
             ' Empty and one-character tokens, logical words, comparison signs and parentheses are
             ' kept as typed. Every other token of two or more characters, numbers included, is
             ' treated as a parameter and replaced.
-            If str_shart(j) <> "" And str_shart(j).Length > 1 And str_shart(j) <> "and" And str_shart(j) <> "or" And str_shart(j) <> "not" And str_shart(j) <> "<>" And str_shart(j) <> "<" And str_shart(j) <> ">" And str_shart(j) <> "<=" And str_shart(j) <> "=>" And str_shart(j) <> "=" And str_shart(j) <> ")" And str_shart(j) <> "(" Then
+            If str_shart(j) <> "" And str_shart(j).Length > 1 And str_shart(j) <> "and" And str_shart(j) <> "or" And str_shart(j) <> "not" And str_shart(j) <> "<>" And str_shart(j) <> "<" And str_shart(j) <> ">" And str_shart(j) <> "<=" And str_shart(j) <> ">=" And str_shart(j) <> "=>" And str_shart(j) <> "=" And str_shart(j) <> ")" And str_shart(j) <> "(" Then
 
                 ' With this form hidden, every parameter becomes 1, so only the shape of the
                 ' formula is checked, not its values.
@@ -34,21 +34,21 @@ Public Class test_abarat_sharti
                     Dim shart_future As String = VB.Trim(str_shart(j))
                     Select Case VB.Mid(shart_future, 1, 2)
                         Case "ka"
-                            Dim saat As Integer = 0
+                            Dim saat As Double = 0
                             Dt2 = New DataTable
                             ' Looks up the daily hours for the selected month in the financial
                             ' year whose range covers the first day of that month.
                             Dt2 = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  mah=" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1) & " and salmali in (select code from p_sal_mali where  shoro<='" & SqlText(Trim(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t3, TextBox).Text)) & "/" & DateFunction.set_mah(Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1)) & "/01' and  payan>='" & SqlText(Trim(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t3, TextBox).Text)) & "/" & DateFunction.set_mah(Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1)) & "/01' )", ClsFunction.DataType.DataTable)
                             If Dt2.Rows.Count > 0 Then
-                                ' saat is an Integer, so the two-decimal result is rounded again
-                                ' to a whole number. For example, 7 h 20 min gives 7.33, which is
-                                ' stored as 7.
+                                ' saat keeps the two-decimal result. For example, 7 h 20 min
+                                ' gives 7.33.
                                 saat = Math.Round(Val(Dt2.Rows(0).Item(0).ToString) + (Val(Dt2.Rows(0).Item(1).ToString) / 60), 2)
                             End If
                             Dim shart_ok As Boolean = False
-                            ' The parameter name is saved here because str_shart(j) is overwritten
-                            ' by the first query, and the later two queries still need the name.
+                            ' The parameter name is saved here because str_shart(j) is reset to 0
+                            ' and overwritten by the first query, and the later two queries still need the name.
                             Dim shart_kol As String = str_shart(j)
+                            str_shart(j) = 0
                             Dt = objDbfunctions.FunQry("select magdar from p_Ev_Etelaate_Mahane where code_estakhdam='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t1, TextBox).Text) & "' and  sal_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t3, TextBox).Text) & "' and  mah_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1) & "' and  code_p ='" & SqlText(Trim(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t6, TextBox).Text)) & "' and noe like 'k%' and name in (select  (name_karkard + ' _ روز')  as  name_karkard from p_av_karkard where parameter='" & SqlText(Trim(shart_kol)) & "')  ", ClsFunction.DataType.DataTable)
                             If Dt.Rows.Count > 0 Then
                                 str_shart(j) = Val(Dt.Rows(0).Item(0).ToString)
@@ -56,7 +56,7 @@ Public Class test_abarat_sharti
                                 shart_ok = True
                             End If
                             Dt = objDbfunctions.FunQry("select magdar,name from p_Ev_Etelaate_Mahane where code_estakhdam='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t1, TextBox).Text) & "' and  sal_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t3, TextBox).Text) & "' and  mah_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1) & "' and  code_p ='" & SqlText(Trim(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t6, TextBox).Text)) & "' and noe like 'k%' and name in (select  (name_karkard + ' _ ساعت')  as  name_karkard from p_av_karkard where parameter='" & SqlText(Trim(shart_kol)) & "')  ", ClsFunction.DataType.DataTable)
-                            If Dt.Rows.Count > 0 Then
+                            If Dt.Rows.Count > 0 AndAlso saat > 0 Then
                                 ' Hours are converted to days and added to the day amount. For
                                 ' example, with saat = 8, a day row of 2 and an hour row of 16
                                 ' give 2 + 2 = 4.
@@ -64,7 +64,7 @@ Public Class test_abarat_sharti
                                 shart_ok = True
                             End If
                             Dt = objDbfunctions.FunQry("select magdar,name from p_Ev_Etelaate_Mahane where code_estakhdam='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t1, TextBox).Text) & "' and  sal_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t3, TextBox).Text) & "' and  mah_jari ='" & Val(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.c1, ComboBox).SelectedIndex + 1) & "' and  code_p ='" & SqlText(Trim(CType(F_Frm_Ev_Etelaate_Mahane_Fardi2.t6, TextBox).Text)) & "' and noe like 'k%' and name in (select  name_karkard + N' _ دقیقه'  as  name_karkard from p_av_karkard where parameter='" & SqlText(Trim(shart_kol)) & "')  ", ClsFunction.DataType.DataTable)
-                            If Dt.Rows.Count > 0 Then
+                            If Dt.Rows.Count > 0 AndAlso saat > 0 Then
                                 ' Minutes are converted with 60 * saat minutes per day. For
                                 ' example, 960 minutes with saat = 8 adds 960 / 480 = 2.
                                 str_shart(j) = str_shart(j) + Math.Round(Val(Dt.Rows(0).Item(0).ToString) / (60 * saat))
@@ -136,7 +136,9 @@ Public Class test_abarat_sharti
             Else
                 ' Operators are padded because the tokens are joined with no separator. Without
                 ' the padding, "1and2" would fail the word-boundary check in
-                ' IsConditionExpression.
+                ' IsConditionExpression. The formula window stores greater-or-equal as "=>", which the
+                ' evaluator reads only as ">=".
+                If str_shart(j) = "=>" Then str_shart(j) = ">="
                 If str_shart(j) = "and" Or str_shart(j) = "or" Or str_shart(j) = "not" Or str_shart(j) = "<>" Or str_shart(j) = "<" Or str_shart(j) = ">" Or str_shart(j) = "<=" Or str_shart(j) = ">=" Or str_shart(j) = "=" Then
                     str_shart(j) = " " + str_shart(j) + " "
 
