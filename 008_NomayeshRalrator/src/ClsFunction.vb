@@ -90,8 +90,8 @@ Public Class ClsFunction
 
             myCmd.CommandText = StrQry
             myCmd.ExecuteNonQuery()
-            funNonQry = True
             myTan.Commit()
+            funNonQry = True
         Catch ex As Exception
             strerr = ex.ToString
             ' A failed rollback is ignored so strerr keeps the original error.
