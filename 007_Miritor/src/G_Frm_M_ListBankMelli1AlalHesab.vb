@@ -461,6 +461,9 @@ Public Class G_Frm_M_ListBankMelli1AlalHesab
             Form_gozaresh.CrystalReportViewer1.ReportSource = myReport
 
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            myReport.Close()
+            myReport.Dispose()
 
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
