@@ -504,6 +504,9 @@ Public Class G_Frm_M_ListBankMelli1Asli
             dtm.SetParameterValue("namefile", CodeSazmanFile & CodeShobe.PadLeft(4, "0"c) & "." & CodeMarhale.PadLeft(If(CodeSazmanFile.Length > 4, 6, 4), "0"c))
             Form_gozaresh.CrystalReportViewer1.ReportSource = dtm
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            dtm.Close()
+            dtm.Dispose()
 
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
