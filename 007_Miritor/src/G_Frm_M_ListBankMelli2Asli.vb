@@ -456,6 +456,9 @@ Public Class G_Frm_M_ListBankMelli2Asli
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = frm
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            frm.Close()
+            frm.Dispose()
 
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, _
