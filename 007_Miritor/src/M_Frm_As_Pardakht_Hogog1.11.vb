@@ -101,6 +101,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             ' ShowDialog blocks until the report viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
     End Sub
 
 
