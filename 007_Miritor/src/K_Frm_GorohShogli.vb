@@ -336,9 +336,9 @@ Public Class K_Frm_GorohShogli
     ''' the form is first shown.
     ''' </summary>
     Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' This runs on every load, not only the first. Its columns must match those read in
+        ' This runs on every load and creates the table only when it does not exist. Its columns must match those read in
         ' dg_show_reshte and written in sabt_reshte.
-        objDbfunctions.FunQry(" CREATE TABLE [dbo].[P_Ka_GorohShogli](" & vbTab & "[Id] [int] NOT NULL," & _
+        objDbfunctions.FunQry(" IF OBJECT_ID(N'[dbo].[P_Ka_GorohShogli]', N'U') IS NULL CREATE TABLE [dbo].[P_Ka_GorohShogli](" & vbTab & "[Id] [int] NOT NULL," & _
 " [Goroh] [int] NOT NULL," & vbTab & "[DateN] [nvarchar](10) NOT NULL," & _
 vbTab & "[MabHP] [int] NULL," & _
 " CONSTRAINT [PK_P_Ka_GorohShogli] PRIMARY KEY CLUSTERED " & _
