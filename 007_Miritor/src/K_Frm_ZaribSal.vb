@@ -274,7 +274,7 @@ Public Class K_Frm_ZaribSal
     Private Sub Form_Estekhtam_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Sal is the primary key, so each year holds at most one row; sabt_reshte relies on this
         ' when it updates an existing year instead of inserting it.
-        objDbfunctions.FunQry(" CREATE TABLE [dbo].[P_Ka_ZaribSal](" & vbTab & "[Sal] [int] NOT NULL," & vbTab & "[Zarib] [int]  NULL," & vbTab & "[MabHP] [numeric](18, 0) NULL," & vbTab & "[MabHK] [numeric](18, 0) NULL, CONSTRAINT [PK_P_Ka_ZaribSal] PRIMARY KEY CLUSTERED (" & vbTab & "[Sal] ASC)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, OPTIMIZE_FOR_SEQUENTIAL_KEY = OFF) ON [PRIMARY]) ON [PRIMARY] ", DataType.DataTable)
+        objDbfunctions.FunQry(" IF OBJECT_ID(N'[dbo].[P_Ka_ZaribSal]', N'U') IS NULL CREATE TABLE [dbo].[P_Ka_ZaribSal](" & vbTab & "[Sal] [int] NOT NULL," & vbTab & "[Zarib] [int]  NULL," & vbTab & "[MabHP] [numeric](18, 0) NULL," & vbTab & "[MabHK] [numeric](18, 0) NULL, CONSTRAINT [PK_P_Ka_ZaribSal] PRIMARY KEY CLUSTERED (" & vbTab & "[Sal] ASC)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, OPTIMIZE_FOR_SEQUENTIAL_KEY = OFF) ON [PRIMARY]) ON [PRIMARY] ", DataType.DataTable)
 
 
         editToolStripButton.Visible = False
