@@ -452,9 +452,9 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                     com_sanad2_zir_As_Pardakht_HogogM.ExecuteNonQuery()
                 End If
                 ' The cost-centre row is written only when all five conditions hold: positive
-                ' total, salsalmali above 1399, NoeMali equal to 1, gg equal to 8 and kk above 0.
+                ' total, salsalmali above 1398, NoeMali equal to 1, gg equal to 8 and kk above 0.
                 ' It reuses r from the benefit line just inserted. Its insert errors are ignored.
-                If monbde > 0 And set_data.salsalmali > 1399 And set_narmafzar.NoeMali = 1 And Val(gg) = 8 And Val(kk) > 0 Then
+                If monbde > 0 And set_data.salsalmali > 1398 And set_narmafzar.NoeMali = 1 And Val(gg) = 8 And Val(kk) > 0 Then
                     Try
                         objDbfunctions.FunQry("insert into sanad2markazhazine select " & Trim(set_data.id_salmali) & " as  salmali,  " & code_s & " as  code_s, '" & r & "' as r, '" & set_data.code_a & "' as code_a,'" & set_data.code_sh & "' as  code_sh, '" & set_data.code_b & "' as  code_b, '" & set_data.code_da & "' as code_da, '" & set_data.code_dy & "' as code_dy, '" & (Val(goroh)) & "' as code_goroh, '" & Val(zirgoroh) & "' as code_zirgoroh, '" & monbde & "' as  mab, '" & Val(m1) & "' as code_m1, '" & Val(m2) & "' as code_m2,'" & Val(m3) & "'  as  code_m3 ", ClsFunction.DataType.DataTable)
                     Catch ex As Exception
