@@ -165,8 +165,8 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
         End Try
         cmd_sanad2_aval.ExecuteNonQuery()
         ' ذخیره بدهکار مرکز هزینه اوليه
-        If set_data.salsalmali > 1399 And set_narmafzar.NoeMali = 1 And Val(D_Frm_Av_Vam_Fardi.g1) = 8 And Val(D_Frm_Av_Vam_Fardi.k1) > 0 Then
-            ' The cost-centre debit row is written only for fiscal years after 1399, NoeMali 1, g1
+        If set_data.salsalmali > 1398 And set_narmafzar.NoeMali = 1 And Val(D_Frm_Av_Vam_Fardi.g1) = 8 And Val(D_Frm_Av_Vam_Fardi.k1) > 0 Then
+            ' The cost-centre debit row is written only for fiscal years after 1398, NoeMali 1, g1
             ' equal to 8 and a nonzero k1. Errors are discarded, and the debit line inserted above
             ' stays.
             Try
@@ -252,12 +252,12 @@ b:      cmd_sanad2_BAnk.Parameters.AddWithValue("@code_h_m", "")
         cmd_sanad2_BAnk.Parameters.AddWithValue("@code_b", set_data.code_b)
         cmd_sanad2_BAnk.Parameters.AddWithValue("@code_da", set_data.code_da)
         cmd_sanad2_BAnk.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-        ' An exception from this insert is discarded; the cheque update and the loan tag below
-        ' still run.
+        ' An exception from this insert is passed on, so the cheque update and the loan tag below
+        ' do not run.
         Try
             cmd_sanad2_BAnk.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         End Try
 
         ' update chek
@@ -299,7 +299,7 @@ b:      cmd_sanad2_BAnk.Parameters.AddWithValue("@code_h_m", "")
             Try
                 cmd_chek.ExecuteNonQuery()
             Catch ex As Exception
-
+                Throw
             End Try
 
         End If
