@@ -23,10 +23,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             End If
             For i As Integer = 0 To dt_bank.Rows.Count - 1
                 Dim shomare_hesab As String = ""
-                Dim mablagk As Integer = 0
+                Dim mablagk As Long = 0
 
                 Dim dt_shomarehesab As New DataTable
-                mablagk = CInt(Val((dt_bank.Rows(i)("mablag_k").ToString)))
+                mablagk = CLng(Val((dt_bank.Rows(i)("mablag_k").ToString)))
                 dt_shomarehesab = objDbfunctions.FunQry(" select shomare_hesab from p_ep_Bank where  code_sazeman='" & Trim(dt_listhboankShar.Rows(0)(0).ToString) & "' and   NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt_bank.Rows(i)(0).ToString) & "' and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(CDbl(Val(c1.SelectedIndex)) + 1).ToString & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra in (select max(tarikh_ejra) from p_ep_Bank where  code_sazeman='" & Trim(dt_listhboankShar.Rows(0)(0).ToString) & "' and    NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt_bank.Rows(i)(0).ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(CDbl(Val(c1.SelectedIndex)) + 1).ToString & "/01' )", ClsFunction.DataType.DataTable)
                 If dt_shomarehesab.Rows.Count > 0 Then
                     shomare_hesab = Trim(dt_shomarehesab.Rows(0)(0).ToString)
@@ -61,10 +61,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                 Dim p_ez As Double = 0
                 For i As Integer = 0 To dt_bank.Rows.Count - 1
                     Dim shomare_hesab As String = ""
-                    Dim mablagk As Integer = 0
+                    Dim mablagk As Long = 0
 
                     Dim dt_shomarehesab As New DataTable
-                    mablagk = CInt(Val((dt_bank.Rows(i)("mablag_k").ToString)))
+                    mablagk = CLng(Val((dt_bank.Rows(i)("mablag_k").ToString)))
                     dt_shomarehesab = objDbfunctions.FunQry(" select shomare_hesab from p_ep_Bank where  code_sazeman='" & Trim(dt_listhboankShar.Rows(0)(0).ToString) & "' and   NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt_bank.Rows(i)(0).ToString) & "' and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(CDbl(Val(c1.SelectedIndex)) + 1).ToString & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra in (select max(tarikh_ejra) from p_ep_Bank where  code_sazeman='" & Trim(dt_listhboankShar.Rows(0)(0).ToString) & "' and    NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt_bank.Rows(i)(0).ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(CDbl(Val(c1.SelectedIndex)) + 1).ToString & "/01' )", ClsFunction.DataType.DataTable)
                     If dt_shomarehesab.Rows.Count > 0 Then
                         shomare_hesab = Trim(dt_shomarehesab.Rows(0)(0).ToString)
