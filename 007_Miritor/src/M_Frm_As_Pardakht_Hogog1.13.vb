@@ -37,7 +37,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             ' created or emptied.
             For i As Integer = 0 To dt1.Rows.Count - 1
                 Dim shoma_hesab As String = ""
-                Dim meghdar As Integer = 0
+                Dim meghdar As Long = 0
 
                 Dim dt2 As New DataTable
 
@@ -99,7 +99,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
                 For i As Integer = 0 To dt1.Rows.Count - 1
                     Dim shoma_hesab As String = ""
-                    Dim meghdar As Integer = 0
+                    Dim meghdar As Long = 0
 
                     Dim dt2 As New DataTable
 
