@@ -42,7 +42,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                 shomare_hesab_param = ""
 
 
-                Dim jam_mablagk As Integer = 0
+                Dim jam_mablagk As Long = 0
                 Dim tbl_shomare_hesab As New DataTable
                 jam_mablagk = Val(tbl_baymeh.Rows(i)("mablag_k").ToString())
 
@@ -108,7 +108,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                     shomare_hesab_param = ""
 
 
-                    Dim jam_mablagk As Integer = 0
+                    Dim jam_mablagk As Long = 0
                     Dim tbl_shomare_hesab As New DataTable
                     jam_mablagk = Val(tbl_baymeh.Rows(i)("mablag_k").ToString())
 
