@@ -24,7 +24,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
             Dim shhshbank2 As String = ""
             Dim dtsh2 As New DataTable
-            Dim mk As Integer = 0
+            Dim mk As Long = 0
             mk = Val(dt.Rows(i)("mablag_k").ToString)
 
             dtsh2 = objDbfunctions.FunQry(" select shomare_hesab from p_ep_Bank where   NoeHesab=N'" & "حساب شخص" & "'  and  code_p='" & Trim(dt.Rows(i).Item(0).ToString) & "' and tarikh_ejra <='" & (Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(Val(c1.SelectedIndex) + 1)).ToString & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra in (select max(tarikh_ejra) from p_ep_Bank where   NoeHesab=N'" & "حساب شخص" & "'  and  code_p='" & Trim(dt.Rows(i).Item(0).ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra <='" & (Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(Val(c1.SelectedIndex) + 1)).ToString & "/01' )", ClsFunction.DataType.DataTable)
@@ -148,6 +148,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
 End Class
