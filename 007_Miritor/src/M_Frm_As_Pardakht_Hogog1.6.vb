@@ -29,11 +29,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
 
             For k As Integer = 0 To dt.Rows.Count - 1
                 Dim shcheckhobe As String = ""
-                Dim mab As Integer = 0
+                Dim mab As Long = 0
                 Dim dtcheckhobe As New DataTable
 
-                ' Val returns a Double, and assigning it to an Integer rounds it, so the total has
-                ' to stay within Integer range.
+                ' Val returns a Double, and assigning it to a Long rounds it.
                 mab = Val(dt.Rows(k).Item("mablag_k").ToString)
 
                 ' Picks the personal account with the latest tarikh_ejra on or before day 01 of
@@ -121,6 +120,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             Form_gozaresh.CrystalReportViewer1.ReportSource = report1
             ' The call blocks until the report viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report1.Close()
+            report1.Dispose()
         End If
 
     End Sub
