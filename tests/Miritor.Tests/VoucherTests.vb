@@ -74,4 +74,25 @@ Partial Public Class PayrollTests
                 PayrollVoucher(paid))
         Assert.Equal({"7,1,1," & paid.Pay.ToString("0") & ",0", "3,1,1,0," & (paid.Pay - paid.Tax).ToString("0"), "3,1,2,0," & paid.Tax.ToString("0")}, Booked(VoucherLines(paid)))
     End Sub
+
+    ' "سند حقوق" once the council has its salary rounding (رند کردن حقوق, saved on "معرفی مزایا"'s
+    ' first tab from the person's account, so with no account of its own) and nothing was rounded:
+    ' the voucher of a person paid below the tax threshold loads, balances and is issued.
+    <Fact>
+    Public Sub VoucherIsIssuedWhenTheRoundingHasNoAccountAndNothingIsRounded()
+        Dim paid As PaidStaff = PaidAt(20000000D)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمزایاوکسواتToolStripMenuItem1")),
+                Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f)
+                                                       Tab(f, "TabControl2", "TabItem1")
+                                                       Click(f, "NewToolStripButton")
+                                                       Field(Of Control)(f, "TextBox2").Text = "رند کردن حقوق"
+                                                       Field(Of ComboBox)(f, "ComboBox4").SelectedItem = "محاسباتی"
+                                                       Field(Of CheckBox)(f, "Ch1").Checked = True
+                                                       Click(f, "SaveToolStripButton")
+                                                       f.Close()
+                                                   End Sub),
+                PayrollVoucher(paid))
+        Assert.Equal(1, Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1 and code_g=0", "رند کردن حقوق", Scope).Rows.Count)
+        Assert.Equal({"7,1,1," & paid.Pay.ToString("0") & ",0", "3,1,1,0," & paid.Pay.ToString("0")}, Booked(VoucherLines(paid)))
+    End Sub
 End Class
