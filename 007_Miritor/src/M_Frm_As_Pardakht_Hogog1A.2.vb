@@ -73,21 +73,21 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                              & "' and code_dy='" & set_data.code_dy & "'   )", ClsFunction.DataType.DataTable)
 
 
-        ' A month counts as posted if sanad2 holds any voucher whose noe_atf starts with
+        ' A month counts as posted if sanad2 holds any voucher of this unit whose noe_atf starts with
         ' "shr_<year>_<month>_", "shrEidi_<year>_<month>_" or "shrMat_<year>_<month>_". They are
         ' tried in that order, and each later query runs only while nothing has matched yet.
         dar_lplayst = True
         nemidonam = Trim("shr_" & Trim(t6.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_")
-        dt22 = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like '" & Replace(nemidonam, "'", "''") & "%' ", ClsFunction.DataType.DataTable)
+        dt22 = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like '" & Replace(nemidonam, "'", "''") & "%' ", ClsFunction.DataType.DataTable)
         If dt22.Rows.Count < 1 Then dar_lplayst = False
         If dar_lplayst = False Then
-            dt22 = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like 'shrEidi_" & Replace(Trim(t6.Text), "'", "''") & "_" & _
+            dt22 = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like 'shrEidi_" & Replace(Trim(t6.Text), "'", "''") & "_" & _
                                                     DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_%' ", ClsFunction.DataType.DataTable)
             If dt22.Rows.Count > 0 Then dar_lplayst = True
 
         End If
         If dar_lplayst = False Then
-            dt22 = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like 'shrMat_" & Replace(Trim(t6.Text), "'", "''") & "_" & _
+            dt22 = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like 'shrMat_" & Replace(Trim(t6.Text), "'", "''") & "_" & _
                                                    DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_%' ", ClsFunction.DataType.DataTable)
             If dt22.Rows.Count > 0 Then dar_lplayst = True
 
