@@ -13,7 +13,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         dtab = objDbfunctions.FunQry("SELECT     code_p, name_p + ' ' + family_p as name, family_p, code_h, name_h, code_g, code_k, code_m, code_t, azafekari+ mamoriat+ jime+ eidi+ mabalg_joze+PayanKar+  refahi  as mablag_k, code_t2,code_mali FROM   p_As_Pardakht_Hogog_show  where     code='" & Val(t1.Text) & " ' and   salmali='" & set_data.id_salmali & " '       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    GROUP BY code_p,name_p,family_p,code_h,name_h,code_g,code_k,code_m,code_t,azafekari,mamoriat,jime,eidi,mabalg_joze,code_t2,code_mali,PayanKar ,refahi", ClsFunction.DataType.DataTable)
 
         If dtab.Rows.Count < 1 Then Exit Sub
-        Dim i, sum As Integer
+        Dim i As Integer, sum As Long
         Dim codehesab As String
         Dim hesabBank As New DataTable
         Dim hogog As New DataSet1
