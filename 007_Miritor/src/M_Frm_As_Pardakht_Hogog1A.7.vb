@@ -182,13 +182,13 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim shomare_hesab As String = ""
-            Dim mablag_pardakhti As Integer = 0
+            Dim mablag_pardakhti As Long = 0
             Dim dt_bank As New DataTable
 
 
-            ' Val reads only the leading numeric part of the text. CInt rounds half to even (2.5
-            ' becomes 2) and throws OverflowException above Int32.MaxValue.
-            mablag_pardakhti = CInt(Val(dt.Rows(i)("mablag_k").ToString()))
+            ' Val reads only the leading numeric part of the text. CLng rounds half to even (2.5
+            ' becomes 2).
+            mablag_pardakhti = CLng(Val(dt.Rows(i)("mablag_k").ToString()))
 
 
 
@@ -303,6 +303,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             rep.SetParameterValue("tarikh", Fensaro.MiladiToShamsi.tabdil(modPublic.dRemoteDate.Year, modPublic.dRemoteDate.Month, modPublic.dRemoteDate.Day))
             My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             My.Forms.Form_gozaresh.ShowDialog()
+            My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
         End If
 
 
@@ -343,10 +346,10 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         For i As Integer = 0 To dt.Rows.Count - 1
             Dim shomare_hesab As String = ""
-            Dim mablag_pardakhti As Integer = 0
+            Dim mablag_pardakhti As Long = 0
             Dim dt_bank As New DataTable
 
-            mablag_pardakhti = CInt(Val(dt.Rows(i)("mablag_k").ToString()))
+            mablag_pardakhti = CLng(Val(dt.Rows(i)("mablag_k").ToString()))
 
 
 
