@@ -76,9 +76,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
         Dim sum As Double = 0
         For j = 0 To dt.Rows.Count - 1
             Dim noe_pardakht As String = ""
-            Dim mablag_ka As Integer
+            Dim mablag_ka As Long
             Dim dt_pardakht As New DataTable
-            ' Val returns a Double, and assigning it to an Integer rounds it.
+            ' Val returns a Double, and assigning it to a Long rounds it.
             mablag_ka = Val(dt.Rows(j).Item("mablag_k").ToString)
             ' Picks the account whose tarikh_ejra is the latest one on or before the first day of
             ' the chosen month in year t6, so a change dated later in that month does not apply
@@ -134,7 +134,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             Wsheet.cells(3, 1) = codeSazman
             Wsheet.cells(3, 3) = sum
             Wsheet.cells(3, 5) = "D"
-            If set_narmafzar.NoeMali <> 3 Then
+            If set_narmafzar.NoeMali = 3 Then
                 Wsheet.cells(3, 7) = "حقوق " & Trim(DateFunction.set_name_mah(c1.SelectedIndex + 1).ToString) & " دهیاری"
             Else
                 Wsheet.cells(3, 7) = "حقوق " & Trim(DateFunction.set_name_mah(c1.SelectedIndex + 1).ToString) & " شهرداری"
