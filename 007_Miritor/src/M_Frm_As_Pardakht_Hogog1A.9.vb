@@ -36,7 +36,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
             For i As Integer = 0 To dt1.Rows.Count - 1
 
                 Dim shh As String = ""
-                Dim mab As Integer = 0
+                Dim mab As Long = 0
                 Dim dt5 As New DataTable
                 mab = Val(dt1.Rows(i)("mablag_k").ToString)
 
@@ -86,7 +86,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                 L = 0
                 For i As Integer = 0 To dt1.Rows.Count - 1
                     Dim shh As String = ""
-                    Dim mab As Integer = 0
+                    Dim mab As Long = 0
                     Dim dt5 As New DataTable
                     mab = Val(dt1.Rows(i)("mablag_k").ToString)
                     dt5 = objDbfunctions.FunQry(" select shomare_hesab from p_ep_Bank where  code_sazeman='" & Trim(dt2.Rows(0)(0).ToString) & "' and   NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt1.Rows(i)(0).ToString) & "' and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(Val(c1.SelectedIndex) + 1) & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra in (select max(tarikh_ejra) from p_ep_Bank where  code_sazeman='" & Trim(dt2.Rows(0)(0).ToString) & "' and    NoeHesab=N'حساب شخص'  and  code_p='" & Trim(dt1.Rows(i)(0).ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and tarikh_ejra <='" & Replace(Trim(t6.Text), "'", "''") & "/" & set_mah(Val(c1.SelectedIndex) + 1) & "/01' )", ClsFunction.DataType.DataTable)
@@ -108,9 +108,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
                         ' "N 3 " plus the bank account from dt2 plus " 4500000".
                         strFile5.WriteLine("N " + dt3.Rows(0)(0).ToString.Trim + " " + dt2.Rows(0)(1).ToString.Trim + " " + dt3.Rows(0)(1).ToString.Trim)
                     End If
-                    ' Each line is the account number, a space, then the amount. mab is an
-                    ' Integer, so an amount above 2,147,483,647 raises an exception. The outer
-                    ' Catch ends the run and shows the error.
+                    ' Each line is the account number, a space, then the amount. An error here
+                    ' ends the run in the outer Catch, which shows it.
                     strFile5.WriteLine(dt5.Rows(0)(0).ToString.Trim + " " + mab.ToString.Trim + "")
                     strFile5.Flush()
                     strFile5.Close()
@@ -171,6 +170,9 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1A
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
     End Sub
 
 End Class
