@@ -191,6 +191,9 @@ Partial Public Class M_Frm_As_Pardakht_alalhasab
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             ' ShowDialog blocks until the viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
         End If
     End Sub
