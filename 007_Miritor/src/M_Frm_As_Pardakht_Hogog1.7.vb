@@ -30,8 +30,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                 ' is also shown in the report title below.
                 code_sazeman = Trim(dt9.Rows(0)(0).ToString)
                 ' These checks run in order and each match overwrites semat, so the last keyword
-                ' found wins. A name containing "توسعه صادرات" also contains "صادرات", so it ends
-                ' with "صادرات". Keep this order when adding banks.
+                ' found wins. A name containing "توسعه صادرات" also contains "صادرات", so the
+                ' "صادرات" test skips such names. Keep this order when adding banks.
                 If InStr(code_sazeman, "انصار") > 0 Then
                     semat = "انصار"
                 End If
@@ -78,11 +78,11 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                 If InStr(code_sazeman, "ملی") > 0 Then
                     semat = "ملی"
                 End If
-                If InStr(code_sazeman, "پاریان") > 0 Then
-                    semat = "پاریان"
+                If InStr(code_sazeman, "پارسیان") > 0 Then
+                    semat = "پارسیان"
                 End If
-                If InStr(code_sazeman, "پسارگاد") > 0 Then
-                    semat = "پسارگاد"
+                If InStr(code_sazeman, "پاسارگاد") > 0 Then
+                    semat = "پاسارگاد"
                 End If
                 If InStr(code_sazeman, "پست") > 0 Then
                     semat = "پست"
@@ -90,7 +90,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
                 If InStr(code_sazeman, "رفاه") > 0 Then
                     semat = "رفاه"
                 End If
-                If InStr(code_sazeman, "صادرات") > 0 Then
+                If InStr(code_sazeman, "صادرات") > 0 AndAlso InStr(code_sazeman, "توسعه صادرات") = 0 Then
                     semat = "صادرات"
                 End If
                 If InStr(code_sazeman, "سامان") > 0 Then
