@@ -313,11 +313,11 @@ Partial Public Class G_Frm_M_ListMaliyat
                         TextKol = TextKol & "," & 15
                         BankVojod = 1
                     End If
-                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "پاریان") > 0 Then
+                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "پارسیان") > 0 Then
                         TextKol = TextKol & "," & 16
                         BankVojod = 1
                     End If
-                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "پسارگاد") > 0 Then
+                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "پاسارگاد") > 0 Then
                         TextKol = TextKol & "," & 17
                         BankVojod = 1
                     End If
@@ -329,7 +329,7 @@ Partial Public Class G_Frm_M_ListMaliyat
                         TextKol = TextKol & "," & 19
                         BankVojod = 1
                     End If
-                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "صادرات") > 0 Then
+                    If InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "صادرات") > 0 AndAlso InStr(Trim(tblmaliat.Rows(0)("Bank").ToString).Trim, "توسعه صادرات") = 0 Then
                         TextKol = TextKol & "," & 20
                         BankVojod = 1
                     End If
