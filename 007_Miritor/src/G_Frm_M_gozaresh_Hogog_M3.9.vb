@@ -105,7 +105,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             For i As Integer = 2 To DataGridView1.Columns.Count - 1
                 ' Empty cells are set to 0 so the Val(...ToString) reads below do not fail on
                 ' Nothing.
-                If DataGridView1.Rows(row_count).Cells(i).Value = Nothing Then DataGridView1.Rows(row_count).Cells(i).Value = 0
+                If IsDBNull(DataGridView1.Rows(row_count).Cells(i).Value) OrElse DataGridView1.Rows(row_count).Cells(i).Value = Nothing Then DataGridView1.Rows(row_count).Cells(i).Value = 0
                 If DataGridView1.Columns(i).Visible = True Then
                     If Trim(DataGridView1.Columns(i).Name) = "bime_mashmol" Then
                         bim_sal = Val(DataGridView1.Rows(row_count).Cells(i).Value.ToString)
