@@ -365,7 +365,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
         Try
             ' "taki" previews the slip in a modal viewer. Any other value prints one uncollated
-            ' copy of pages 1 to 1000. Errors in either path are swallowed.
+            ' copy of pages 1 to 1000. Errors in either path are shown to the user.
             If noe = "taki" Then
                 Form_gozaresh.CrystalReportViewer1.ReportSource = fish
                 Form_gozaresh.ShowDialog()
@@ -373,6 +373,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                 fish.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            fish.Close()
+            fish.Dispose()
         End Try
 
     End Sub
