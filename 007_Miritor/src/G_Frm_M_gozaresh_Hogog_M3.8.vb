@@ -403,6 +403,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
+        Finally
+            rep.Close()
+            rep.Dispose()
         End Try
 
     End Sub
