@@ -97,4 +97,50 @@ Partial Public Class PayrollTests
         Assert.Equal(30.0, worked)
         Assert.Equal(worked, Val(lines(Array.IndexOf(names, "کارکرد موثر"))))
     End Sub
+
+    ' "لیست سالیانه" (side bar) for the paid person's Farvardin, with their effective-work cell
+    ' emptied (.NET's grid then holds the style's DataSourceNullValue, DBNull; Mono's keeps the old
+    ' value, so the test puts it there): the split slips (فرمت1, فرمت3) count the empty cell as 0
+    ' and still carry the person's net pay. The split needs a council with a population.
+    <Fact>
+    Public Sub AnnualSlipCountsAClearedCellAsZero()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim net As New List(Of Double)
+        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
+        Dim slip As Func(Of String, Stage()) = Function(item) {
+            Window(Of G_Frm_M_gozaresh_Hogog_M3)(Sub(f)
+                                                     Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
+                                                     Dim cell As DataGridViewCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) Trim(r.Cells(0).Value & "") = paid.Code).Cells(grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText.Trim() = "کارکرد موثر").Index)
+                                                     cell.Value = cell.InheritedStyle.DataSourceNullValue
+                                                     ClickRow(grid, 0, paid.Code)
+                                                     Click(f, item)
+                                                 End Sub),
+            New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                            .Act = Sub()
+                                       net.Add(Val(viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "mablag_pardakhty").SubItems(1).Text))
+                                       Front().Close()
+                                   End Sub}}
+        Query("update dehyari set Jamiyat=100 where code_dy=@p0", Scope)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem18")),
+                    New Stage With {.Ready = Function() TypeOf Front() Is G_Frm_M_gozaresh_Hogog3 AndAlso Field(Of DataGridView)(Front(), "DataGridView1").Rows.Count > 0,
+                                    .Act = Sub()
+                                               Dim list As Form = Front()
+                                               Field(Of Control)(list, "te1").Text = CStr(paid.Type)
+                                               Field(Of Control)(list, "t1").Text = CStr(Year)
+                                               Field(Of Control)(list, "t2").Text = CStr(Year)
+                                               Field(Of ComboBox)(list, "c1").SelectedIndex = 0
+                                               Field(Of ComboBox)(list, "c2").SelectedIndex = 0
+                                               ClickRow(Field(Of DataGridView)(list, "DataGridView1"), 0, paid.Code)
+                                               Click(list, "ButtonX2")
+                                               Click(list, "ToolStripButton3")
+                                           End Sub},
+                    slip("ToolStripLabel1"), slip("ToolStripLabel3"),
+                    Window(Of G_Frm_M_gozaresh_Hogog_M3)(Sub(f) f.Close()),
+                    Window(Of G_Frm_M_gozaresh_Hogog3)(Sub(list) list.Close()))
+        Finally
+            Query("update dehyari set Jamiyat=null where code_dy=@p0", Scope)
+        End Try
+        Assert.Equal({CDbl(paid.Pay - paid.Tax), CDbl(paid.Pay - paid.Tax)}, net.ToArray())
+    End Sub
 End Class
