@@ -143,4 +143,29 @@ Partial Public Class PayrollTests
         End Try
         Assert.Equal({CDbl(paid.Pay - paid.Tax), CDbl(paid.Pay - paid.Tax)}, net.ToArray())
     End Sub
+
+    ' "لیست حقوق شخص" (side bar) for Farvardin of last year, before the effective work time was
+    ' an earning, then of this year: each report is shown, this year's with the person's
+    ' effective work (30 days) last among the work totals.
+    <Fact>
+    Public Sub PersonsSalaryReportShowsAYearWithoutEffectiveWork()
+        Dim paid As PaidStaff = PaidPerson()
+        Dim totals As New List(Of String)
+        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
+        Dim report As Func(Of Integer, Stage()) = Function(y) {Window(Of G_Frm_M_gozaresh_Hogog2)(Sub(f)
+                                                                                                      Field(Of Control)(f, "t2").Text = paid.Code
+                                                                                                      Field(Of Control)(f, "t1").Text = CStr(y)
+                                                                                                      Field(Of ComboBox)(f, "c1").SelectedIndex = 1
+                                                                                                      Click(f, "ToolStripButton3")
+                                                                                                  End Sub),
+                                                                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                                                                                .Act = Sub()
+                                                                                           totals.Add(viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "jam_karkard").SubItems(1).Text)
+                                                                                           Front().Close()
+                                                                                       End Sub}}
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem17")), report(Year - 1), report(Year),
+                Window(Of G_Frm_M_gozaresh_Hogog2)(Sub(f) f.Close()))
+        Assert.Equal(2, totals.Count)
+        Assert.Equal(30.0, Val(totals(1).Split({vbCrLf}, StringSplitOptions.None).Last()))
+    End Sub
 End Class
