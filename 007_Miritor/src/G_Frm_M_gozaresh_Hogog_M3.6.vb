@@ -285,6 +285,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            rep_Fish_Hogog.Close()
+            rep_Fish_Hogog.Dispose()
         End Try
     End Sub
 
