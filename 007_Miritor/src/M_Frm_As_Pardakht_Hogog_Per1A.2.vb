@@ -41,7 +41,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
             For i = 0 To bimari.Rows.Count - 1
                 Dim kol_shr As String = Trim("shr_" & Trim(M_Frm_As_Pardakht_Hogog1A.t6.Text) & "_" & DateFunction.set_mah(CStr(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex + 1)) & "_" & Trim(bimari.Rows(i)(0).ToString))
                 Dim sal_mah_code As String = (Trim(M_Frm_As_Pardakht_Hogog1A.t6.Text) & "_" & DateFunction.set_mah(CStr(M_Frm_As_Pardakht_Hogog1A.c1.SelectedIndex + 1)) & "_" & Trim(bimari.Rows(i)(0).ToString)).Replace("'", "''")
-                t = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like '" & kol_shr.Replace("'", "''") & "%'  or noe_atf like 'shrEidi_" & sal_mah_code & "%'   or noe_atf like 'shrMat_" & sal_mah_code & "%' ", ClsFunction.DataType.DataTable)
+                t = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (noe_atf like '" & kol_shr.Replace("'", "''") & "%'  or noe_atf like 'shrEidi_" & sal_mah_code & "%'   or noe_atf like 'shrMat_" & sal_mah_code & "%') ", ClsFunction.DataType.DataTable)
                 If t.Rows.Count > 0 Then
 
                     If t_estekhdam = "" Then
@@ -50,7 +50,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
                         t_estekhdam = t_estekhdam & " , " & Trim(bimari.Rows(i)(0).ToString)
                     End If
                 End If
-                salari = objDbfunctions.FunQry("select code_s from sanad2 where noe_atf like '" & kol_shr.Replace("'", "''") & "%'  ", ClsFunction.DataType.DataTable)
+                salari = objDbfunctions.FunQry("select code_s from sanad2 where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and noe_atf like '" & kol_shr.Replace("'", "''") & "%'  ", ClsFunction.DataType.DataTable)
                 If salari.Rows.Count > 0 Then
 
                     If code_estekhdam = "" Then
