@@ -183,7 +183,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
         Else
             If Pmsgbox.ShowMessage(1, "آیا می خواهید مبلغ ردیف فوق به سایر ردیف ها کپی شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then Exit Sub
 
-            Dim jam As Integer = 0
+            Dim jam As Double = 0
             For k = 0 To DataGridView2.Rows.Count - 1
                 ' Any exception ends the whole copy. Rows already processed keep their database
                 ' updates, later rows are skipped, and t7 and t8 keep their old totals.
@@ -251,8 +251,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog_Per1A
 
                     ' The row total is columns 3 to 8 plus 22; deductions are not part of it.
                     DataGridView2.Rows(k).Cells(9).Value = Val(DataGridView2.Rows(k).Cells(3).Value.ToString) + Val(DataGridView2.Rows(k).Cells(4).Value.ToString) + Val(DataGridView2.Rows(k).Cells(5).Value.ToString) + Val(DataGridView2.Rows(k).Cells(6).Value.ToString) + Val(DataGridView2.Rows(k).Cells(7).Value.ToString) + Val(DataGridView2.Rows(k).Cells(8).Value.ToString) + Val(DataGridView2.Rows(k).Cells(22).Value.ToString)
-                    ' jam is an Integer, so the running sum is rounded on each assignment. A total
-                    ' past 2,147,483,647 throws and ends the copy.
+                    ' jam is a Double, so the running sum keeps its fractional part and full range.
                     jam = jam + Val(DataGridView2.Rows(k).Cells(9).Value.ToString) + Val(DataGridView2.Rows(k).Cells(10).Value.ToString) + Val(DataGridView2.Rows(k).Cells(11).Value.ToString) + Val(DataGridView2.Rows(k).Cells(12).Value.ToString)
 
                 Catch ex As Exception : Exit Sub
