@@ -64,6 +64,22 @@ Partial Public Class PayrollTests
         Next
     End Sub
 
+    ' An earning's formula (محاسباتی) with a condition that uses greater-or-equal, the "=>" the
+    ' formula window writes: the condition passes its check and is saved with the formula.
+    <Fact>
+    Public Sub EarningFormulaIsSavedWithAGreaterOrEqualCondition()
+        Session()
+        Dim type As String = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As Integer
+        Payroll(EmploymentType(type),
+                Window(Of Frm_Main_payroll)(Sub(m) code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)),
+                EarningFor(name, "محاسباتی", Function() code, True))
+        Dim rows As DataTable = Query("select ebarat_sharti from p_avmazaya_mohasebat where name_mazaya=@p0 and code_dy=@p1", name, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("~3~=>~1", rows.Rows(0)(0).ToString().Trim())
+    End Sub
+
     ' The monthly calculation (ورود اطلاعات ماهانه گروهی, محاسبه) of a person hired under a decree
     ' (حکم استخدام) in the council's normal tax group: pay from the decree, tax from the tax table
     ' the council's registration made (گروه عادی: nothing up to 27,500,000 a month, 10% above, up

@@ -114,8 +114,9 @@ Partial Public Class PayrollTests
     ' "معرفی مزایا": an earning with its properties for employment type code from Farvardin of
     ' this year, taxable and insurable (on its خصوصیات tab, after choosing the type on the نوع
     ' استخدام tab), on the first basis its kind offers: base pay (حکمی) fixed; the effective work
-    ' time (کارکرد موثر, محاسباتی) by days, through its formula, 30.
-    Private Shared Function EarningFor(ByVal name As String, ByVal kind As String, ByVal type As Func(Of Integer)) As Stage()
+    ' time (کارکرد موثر, محاسباتی) by days, through its formula, 30; with condition, the formula's
+    ' condition 3 >= 1, built with the window's greater-or-equal button.
+    Private Shared Function EarningFor(ByVal name As String, ByVal kind As String, ByVal type As Func(Of Integer), Optional ByVal condition As Boolean = False) As Stage()
         Dim stages As New List(Of Stage)(Earnings(name, kind))
         stages.RemoveAt(stages.Count - 1)
         ' An earning another employment type has: chosen in the list, then its نوع استخدام tab.
@@ -141,6 +142,12 @@ Partial Public Class PayrollTests
             stages.Add(Window(Of D_Frm_Av_mazaya_Mohasebat)(Sub(formula)
                                                                 Click(formula, "ButtonX_3")
                                                                 Click(formula, "ButtonX_0")
+                                                                If condition Then
+                                                                    Field(Of RadioButton)(formula, "RadioButton2").Checked = True
+                                                                    For Each button As String In {"ButtonX_3", "bozorgtarMosaviB", "ButtonX_1"}
+                                                                        Click(formula, button)
+                                                                    Next
+                                                                End If
                                                                 Click(formula, "saveToolStripButton")
                                                                 formula.Close()
                                                             End Sub))
