@@ -148,9 +148,9 @@ Public Class test_abarat_sharti
 
         Next
         ' When this form is visible, all substitution and padding is thrown away and the raw
-        ' tokens are joined as typed.
+        ' tokens are joined as typed, greater-or-equal ("=>") as the evaluator reads it.
         If F_Frm_Ev_AhkamMaMoriyat.Visible = True Then
-            str_shart = Split(shart, "~")
+            str_shart = Split(Replace(shart, "=>", ">="), "~")
 
         End If
         vasf_shart = Join(str_shart, "")
