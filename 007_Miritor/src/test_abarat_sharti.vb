@@ -15,13 +15,15 @@ Public Class test_abarat_sharti
     Private Function GenerateCannedRoutine(ByVal shart As String, Optional ByVal noe As String = "", Optional ByVal mablag As Integer = 0) As System.Text.StringBuilder
 
         Dim vasf_shart As String
+        ' The formula window stores greater-or-equal as "=>", which the evaluator reads only as ">=".
+        shart = Replace(shart, "=>", ">=")
         Dim str_shart() As String = Split(shart, "~")
         Dim j As Integer = 0
         For j = 0 To str_shart.GetUpperBound(0)
             ' Empty and one-character tokens, logical words, comparison signs and parentheses are
             ' kept as typed. Every other token of two or more characters, numbers included, is
             ' treated as a parameter and replaced.
-            If str_shart(j) <> "" And str_shart(j).Length > 1 And str_shart(j) <> "and" And str_shart(j) <> "or" And str_shart(j) <> "not" And str_shart(j) <> "<>" And str_shart(j) <> "<" And str_shart(j) <> ">" And str_shart(j) <> "<=" And str_shart(j) <> ">=" And str_shart(j) <> "=>" And str_shart(j) <> "=" And str_shart(j) <> ")" And str_shart(j) <> "(" Then
+            If str_shart(j) <> "" And str_shart(j).Length > 1 And str_shart(j) <> "and" And str_shart(j) <> "or" And str_shart(j) <> "not" And str_shart(j) <> "<>" And str_shart(j) <> "<" And str_shart(j) <> ">" And str_shart(j) <> "<=" And str_shart(j) <> ">=" And str_shart(j) <> "=" And str_shart(j) <> ")" And str_shart(j) <> "(" Then
 
                 ' With this form hidden, every parameter becomes 1, so only the shape of the
                 ' formula is checked, not its values.
@@ -136,9 +138,7 @@ Public Class test_abarat_sharti
             Else
                 ' Operators are padded because the tokens are joined with no separator. Without
                 ' the padding, "1and2" would fail the word-boundary check in
-                ' IsConditionExpression. The formula window stores greater-or-equal as "=>", which the
-                ' evaluator reads only as ">=".
-                If str_shart(j) = "=>" Then str_shart(j) = ">="
+                ' IsConditionExpression.
                 If str_shart(j) = "and" Or str_shart(j) = "or" Or str_shart(j) = "not" Or str_shart(j) = "<>" Or str_shart(j) = "<" Or str_shart(j) = ">" Or str_shart(j) = "<=" Or str_shart(j) = ">=" Or str_shart(j) = "=" Then
                     str_shart(j) = " " + str_shart(j) + " "
 
@@ -148,9 +148,9 @@ Public Class test_abarat_sharti
 
         Next
         ' When this form is visible, all substitution and padding is thrown away and the raw
-        ' tokens are joined as typed, greater-or-equal ("=>") as the evaluator reads it.
+        ' tokens are joined as typed.
         If F_Frm_Ev_AhkamMaMoriyat.Visible = True Then
-            str_shart = Split(Replace(shart, "=>", ">="), "~")
+            str_shart = Split(shart, "~")
 
         End If
         vasf_shart = Join(str_shart, "")
