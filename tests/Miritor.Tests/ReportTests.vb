@@ -1,6 +1,21 @@
 Imports Miritor
 
 Partial Public Class PayrollTests
+    ' The report viewer of the preview window in front, once there is one; it shows each table of
+    ' the report in a grid and each parameter in a list.
+    Private Shared Function ReportViewer() As Control
+        Return If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
+    End Function
+
+    Private Shared Function ReportTable(ByVal name As String) As DataTable
+        Dim pages = ReportViewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+        Return pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(t) t.TableName = name)
+    End Function
+
+    Private Shared Function ReportParameter(ByVal name As String) As String
+        Return ReportViewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = name).SubItems(1).Text
+    End Function
+
     ' "چاپ فیش حقوق ▸ همه پرسنل فرمت1" on the overall payroll list (the salary list's C2 choice)
     ' shows the payslip of the person whose month the program calculated from their decree: the
     ' base pay among the earnings, the tax among the deductions, and the net pay.
@@ -8,17 +23,14 @@ Partial Public Class PayrollTests
     Public Sub PayslipsForAllShowThePersonsCalculatedPay()
         Dim paid As PaidStaff = PaidPerson()
         Dim slips As DataTable = Nothing
-        ' The preview window: its viewer shows each table of the report in a grid.
-        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
         Payroll(SalaryList(paid, Sub(list)
                                      Field(Of ComboBox)(list, "C2").SelectedIndex = 1
                                      Click(list, "ToolStripButton3")
                                  End Sub),
                 Window(Of Frm_M_gozaresh_Hogog_MKol)(Sub(f) Click(f, "فرمت1ToolStripMenuItem1")),
-                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                New Stage With {.Ready = Function() ReportViewer() IsNot Nothing,
                                 .Act = Sub()
-                                           Dim pages = viewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
-                                           slips = pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(t) t.TableName = "fish_hogog")
+                                           slips = ReportTable("fish_hogog")
                                            Front().Close()
                                        End Sub},
                 Window(Of Frm_M_gozaresh_Hogog_MKol)(Sub(f) f.Close()),
@@ -37,7 +49,6 @@ Partial Public Class PayrollTests
     Public Sub SalaryListPrintPutsEffectiveWorkBesideItsCaption()
         Dim paid As PaidStaff = PaidPerson()
         Dim effective As Double, work As String = Nothing, captions As String = Nothing
-        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
         Payroll(SalaryList(paid, Sub(list)
                                      Field(Of ComboBox)(list, "C2").SelectedIndex = 0
                                      Click(list, "ToolStripButton3")
@@ -48,12 +59,11 @@ Partial Public Class PayrollTests
                                                           effective = Val(row.Cells(grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText.Trim() = "کارکرد موثر").Index).Value & "")
                                                           Click(f, "فرمت1ToolStripMenuItem")
                                                       End Sub),
-                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                New Stage With {.Ready = Function() ReportViewer() IsNot Nothing,
                                 .Act = Sub()
-                                           Dim pages = viewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
-                                           Dim list As DataTable = pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(t) t.TableName = "hogog")
+                                           Dim list As DataTable = ReportTable("hogog")
                                            work = list.Rows.Cast(Of DataRow)().Single(Function(r) r("code_p").ToString().Trim() = paid.Code)("karkard").ToString()
-                                           captions = viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "karkard").SubItems(1).Text
+                                           captions = ReportParameter("karkard")
                                            Front().Close()
                                        End Sub},
                 Window(Of G_Frm_M_gozaresh_Hogog_M0A)(Sub(f) f.Close()),
@@ -70,7 +80,6 @@ Partial Public Class PayrollTests
         Dim paid As PaidStaff = PaidPerson()
         Dim worked As Double
         Dim labels As String = Nothing, values As String = Nothing
-        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
         Payroll(SalaryList(paid, Sub(list)
                                      Field(Of ComboBox)(list, "C2").SelectedIndex = 1
                                      Click(list, "ToolStripButton3")
@@ -81,11 +90,10 @@ Partial Public Class PayrollTests
                                                          worked = Val(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) Trim(r.Cells(0).Value & "") = paid.Code).Cells(column.Index).Value & "")
                                                          Click(f, "فرمت1ToolStripMenuItem")
                                                      End Sub),
-                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                New Stage With {.Ready = Function() ReportViewer() IsNot Nothing,
                                 .Act = Sub()
-                                           labels = viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "karkard").SubItems(1).Text
-                                           Dim pages = viewer().Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
-                                           Dim list As DataTable = pages.Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).Single(Function(x) x.TableName = "hogog")
+                                           labels = ReportParameter("karkard")
+                                           Dim list As DataTable = ReportTable("hogog")
                                            values = list.Rows.Cast(Of DataRow)().Single(Function(r) r("code_p").ToString().Trim() = paid.Code)("karkard").ToString()
                                            Front().Close()
                                        End Sub},
@@ -106,7 +114,6 @@ Partial Public Class PayrollTests
     Public Sub AnnualSlipCountsAClearedCellAsZero()
         Dim paid As PaidStaff = PaidPerson()
         Dim net As New List(Of Double)
-        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
         Dim slip As Func(Of String, Stage()) = Function(item) {
             Window(Of G_Frm_M_gozaresh_Hogog_M3)(Sub(f)
                                                      Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView1")
@@ -115,9 +122,9 @@ Partial Public Class PayrollTests
                                                      ClickRow(grid, 0, paid.Code)
                                                      Click(f, item)
                                                  End Sub),
-            New Stage With {.Ready = Function() viewer() IsNot Nothing,
+            New Stage With {.Ready = Function() ReportViewer() IsNot Nothing,
                             .Act = Sub()
-                                       net.Add(Val(viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "mablag_pardakhty").SubItems(1).Text))
+                                       net.Add(Val(ReportParameter("mablag_pardakhty")))
                                        Front().Close()
                                    End Sub}}
         Query("update dehyari set Jamiyat=100 where code_dy=@p0", Scope)
@@ -151,16 +158,15 @@ Partial Public Class PayrollTests
     Public Sub PersonsSalaryReportShowsAYearWithoutEffectiveWork()
         Dim paid As PaidStaff = PaidPerson()
         Dim totals As New List(Of String)
-        Dim viewer As Func(Of Control) = Function() If(Front() Is Nothing, Nothing, Front().Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "CrystalReportViewer"))
         Dim report As Func(Of Integer, Stage()) = Function(y) {Window(Of G_Frm_M_gozaresh_Hogog2)(Sub(f)
                                                                                                       Field(Of Control)(f, "t2").Text = paid.Code
                                                                                                       Field(Of Control)(f, "t1").Text = CStr(y)
                                                                                                       Field(Of ComboBox)(f, "c1").SelectedIndex = 1
                                                                                                       Click(f, "ToolStripButton3")
                                                                                                   End Sub),
-                                                                New Stage With {.Ready = Function() viewer() IsNot Nothing,
+                                                                New Stage With {.Ready = Function() ReportViewer() IsNot Nothing,
                                                                                 .Act = Sub()
-                                                                                           totals.Add(viewer().Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "jam_karkard").SubItems(1).Text)
+                                                                                           totals.Add(ReportParameter("jam_karkard"))
                                                                                            Front().Close()
                                                                                        End Sub}}
         Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "ButtonItem17")), report(Year - 1), report(Year),
