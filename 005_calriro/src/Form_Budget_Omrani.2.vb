@@ -41,7 +41,7 @@ Partial Public Class Form_Budget_Omrani
     End Sub
 
     Private Sub TextBoxX20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxX20.KeyDown
-
+        If e.KeyCode = Keys.Enter Then
             Try
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 Me.ActiveControl = Me.DataGridView1
@@ -49,7 +49,7 @@ Partial Public Class Form_Budget_Omrani
             Catch ex As Exception
 
             End Try
-
+        End If
     End Sub
 
     Private Sub TextBoxX20_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxX20.TextChanged
