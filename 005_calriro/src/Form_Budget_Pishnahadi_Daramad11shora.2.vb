@@ -50,6 +50,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
         Dim dttt As DataTable
         Dim i As Integer = 0
         Dim qry1 As String = ""
+        Dim khata As Boolean = False
 
         qry1 = " update budje_pishnahadi_daramad set DateSabt='" & set_data.date_roze & "' ," _
                     & "mab_p_v_g_dore_gabl=0,mab_p_b_m_dore_gabl=0,mab_p_v_g_sa_mabna_baravord=0,mab_p_v_g_noh_mabna_baravord=0  where code_a='" & set_data.code_a & "' " _
@@ -1122,7 +1123,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
                     Dim cmd As New SqlCommand
 
                     cmd.Connection = Fensaro.set_data.con
-                    If dt_bud.Rows.Count < 1 Then
+                    If dt.Rows.Count < 1 Then
 
                         cmd.CommandText = "insert into budje_pishnahadi_daramad" _
                             & "(salmali,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy," _
@@ -1176,15 +1177,19 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad11shora
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        If Not khata Then MessageBox.Show(ex.Message)
+                        khata = True
                     End Try
                 Catch ex As Exception
-
+                    If Not khata Then MessageBox.Show(ex.Message)
+                    khata = True
                 End Try
             Next
         End If
 
-        objDbfunctions.FunQry("update budje_date set  LoadeAvalD='1'  where  salmali='" & set_data.id_salmali & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+        If Not khata Then
+            objDbfunctions.FunQry("update budje_date set  LoadeAvalD='1'  where  salmali='" & set_data.id_salmali & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+        End If
 
 
         DataGridView1.DataSource = Nothing
