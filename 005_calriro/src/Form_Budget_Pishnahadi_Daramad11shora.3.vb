@@ -143,10 +143,10 @@ ClsFunction.DataType.DataTable)
         Try
             ' Opens the PDF with whatever program the system associates with it. The file must be
             ' in the buffer folder. Any failure, such as a missing file or no associated program,
-            ' is caught and nothing is shown to the user.
+            ' is caught and its message is shown to the user.
             Process.Start(buffer & "\یادداشت بودجه.pdf")
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ ClsFunction.DataType.DataTable)
             ' FileDeleteBodje subfolder. Errors are caught the same way as for the guide.
             Process.Start(buffer & "\FileDeleteBodje\درآمد دهیاری " & name_dy & ".xlsx")
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles ToolStripButton8.Click
