@@ -209,11 +209,11 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                                         Next
                                         ' The OR terms are wrapped in one bracket so they bind
                                         ' inside the AND chain of the ledger query.
+                                        Dim hasTerms As Boolean = (srch <> "")
                                         srch = " and (" & srch & " ) "
-                                        ' This Count is the view left by whichever filter was last
-                                        ' applied to tbl_hesab_get in the loop above, not a count
-                                        ' of the terms in srch.
-                                        If tbl_hesab_get.DefaultView.Count > 0 Then
+                                        ' Runs only when at least one sheet row added a term to
+                                        ' srch in the loop above.
+                                        If hasTerms Then
                                             ' Vouchers with noe '1' or '2' are left out of every
                                             ' ledger total. The value is sum(mab_bas) minus
                                             ' sum(mab_bad).
@@ -275,8 +275,9 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                                             End If
                                         Next
 
+                                        Dim hasTerms1 As Boolean = (srch1 <> "")
                                         srch1 = " and (" & srch1 & " ) "
-                                        If tbl_hesab_set.DefaultView.Count > 0 Then
+                                        If hasTerms1 Then
                                             ' mab_noe is spliced in as a column name, so it must
                                             ' stay one of the four budget columns picked above.
                                             ' The scaling runs in SQL. With index 1, a sum of
@@ -620,9 +621,9 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                                     pishnahadi.Rows(j).Item("mab_p_v_g_dore_gabl") = Val(pishnahadi.Rows(j).Item("mab_p_v_g_dore_gabl").ToString) + Math.Round(Val(tb_mab_bas_.Rows(0)(0).ToString) / TagsimArgam)
                                 End If
 
-                                ' This is not a SUM: only the first row returned for code98 or
-                                ' code97 is added.
-                                tb_mab_bas_ = QryCodeH("select  Round(mab_boje_m / " & mokhraj & ",0) *  " & mokhraj1 & "    from budje_pishnahadi_daramad_show where    (code_h_t2=@code98  or  code_h_t2=@code97)    and   salmali='" & code_sal_gabl & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", OleDB_adepter_modol.Rows(i)("code98").ToString.Trim, OleDB_adepter_modol.Rows(i)("code97").ToString.Trim)
+                                ' The approved amounts of all rows for code98 and code97 are
+                                ' summed and added.
+                                tb_mab_bas_ = QryCodeH("select  Round(sum(mab_boje_m) / " & mokhraj & ",0) *  " & mokhraj1 & "    from budje_pishnahadi_daramad_show where    (code_h_t2=@code98  or  code_h_t2=@code97)    and   salmali='" & code_sal_gabl & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", OleDB_adepter_modol.Rows(i)("code98").ToString.Trim, OleDB_adepter_modol.Rows(i)("code97").ToString.Trim)
 
                                 If tb_mab_bas_.Rows.Count > 0 Then
                                     pishnahadi.Rows(j).Item("mab_p_b_m_dore_gabl") = Val(pishnahadi.Rows(j).Item("mab_p_b_m_dore_gabl").ToString) + Val(tb_mab_bas_.Rows(0)(0).ToString)
@@ -655,6 +656,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
 
 
                 For i = 0 To pishnahadi.Rows.Count - 1
+                    If pishnahadi.Rows(i)("noe").ToString.Trim = "2" Then Continue For
                     ' Per-account Try: a failing lookup, insert or update skips only that account.
                     Try
 
