@@ -176,6 +176,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
             End Try
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
