@@ -88,7 +88,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariE99_1
                 DataGridView1.CurrentRow.Cells(0).ReadOnly = True
                 DataGridView1.CurrentRow.Cells(1).ReadOnly = True
                 ' Columns 2, 4 and 6 stay editable only on rows whose column 10 value is 1.
-                If Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) <> 1 Then
+                If Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)) <> 1 Then
                     DataGridView1.CurrentRow.Cells(4).ReadOnly = True
                     DataGridView1.CurrentRow.Cells(2).ReadOnly = True
                     DataGridView1.CurrentRow.Cells(6).ReadOnly = True
