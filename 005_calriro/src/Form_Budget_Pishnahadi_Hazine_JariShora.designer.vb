@@ -659,7 +659,7 @@ Partial Class Form_Budget_Pishnahadi_Hazine_JariShora
         '
         'Column4
         '
-        Me.Column4.HeaderText = "عملکرد قطعی سال 1389عملکرد قطعی سال 1389"
+        Me.Column4.HeaderText = "عملکرد قطعی سال 1389"
         Me.Column4.Name = "Column4"
         Me.Column4.Width = 200
         '
