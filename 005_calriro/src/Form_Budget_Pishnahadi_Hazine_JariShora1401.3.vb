@@ -40,7 +40,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora1401
                 End If
                 If Val(DataGridView1.Rows(a).Cells(5).Value.ToString) = 0 Then
                     ' Fills column 5 with the previous year's revised budget, also in thousands.
-                    br = objDbfunctions.FunQry("select mab_boje_motamem from budje_pishnahadi_daramad where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & mab & " and code_g=" & Val(DataGridView1.Rows(a).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(a).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(a).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(a).Cells(11).Value.ToString) & "  and code_t2=" & Val(DataGridView1.Rows(a).Cells(12).Value.ToString) & " ", DataType.DataTable)
+                    br = objDbfunctions.FunQry("select mab_motamem from budje_pishnahadi_hazinejari where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & mab & " and code_g=" & Val(DataGridView1.Rows(a).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(a).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(a).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(a).Cells(11).Value.ToString) & "  and code_t2=" & Val(DataGridView1.Rows(a).Cells(12).Value.ToString) & " ", DataType.DataTable)
                     If br.Rows.Count > 0 Then
                         DataGridView1.Rows(a).Cells(5).Value = Math.Round(Val(br.Rows(0).Item(0).ToString) / 1000)
                     End If
