@@ -232,6 +232,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         End If
 
         flag = False
+        objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & noe_filde & "'   and CodeKarbar =" & set_data.code & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         dt3 = objDbfunctions.FunQry_sys(" select *  from FrmFlag where FrmName='" & Me.Name.Trim & noe_filde & "'   and CodeKarbar <>" & set_data.code & "  and code =" & Val(Me.t2.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & set_data.code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt3.Rows.Count > 0 Then
             sabt_form = True
