@@ -156,11 +156,13 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             cmd.Parameters.AddWithValue("@p_mt_magdar", Val(Replace(t16.Text, ",", "")))
             cmd.Parameters.AddWithValue("@p_mt_hazinevahed", Val(Replace(t17.Text, ",", "")))
             cmd.Parameters.AddWithValue("@p_mt_dalayel", Trim(t19.Text))
-            ' Any failure while writing is caught here and not reported. The refresh and the field
-            ' clearing at the end still run.
+            ' Any failure while writing is reported here and the method stops, so the entry fields
+            ' keep their values.
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
@@ -230,6 +232,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
@@ -289,6 +293,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
         ' This is the last stage in the cascade, so only its own columns are written.
@@ -339,13 +345,14 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
 
-        ' The list is refreshed after the write so that it shows the saved row. It is refreshed
-        ' the same way when the write did not succeed.
+        ' The list is refreshed after the write so that it shows the saved row. A failed write
+        ' returns before this point.
         dg_show2()
         ' The stored codes are reset together with the text boxes so that the next entry starts
         ' from nothing.
