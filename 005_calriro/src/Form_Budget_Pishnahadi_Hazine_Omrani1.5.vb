@@ -57,6 +57,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
         End If
@@ -70,6 +72,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
         If noe_filde = "p_mt_" Then
@@ -78,6 +82,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
         If noe_filde = "mt_" Then
@@ -86,6 +92,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
@@ -97,6 +105,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         Try
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' The grid is reloaded after the purge, so rows removed by either delete disappear from
         ' it.
