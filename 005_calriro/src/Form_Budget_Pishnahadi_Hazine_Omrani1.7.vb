@@ -257,7 +257,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
                                     " mt_olaviat=@mt_olaviat, mt_address=@mt_address, mt_karfarma=@mt_karfarma, mt_paymani=@mt_paymani, mt_amani=@mt_amani," &
                                     " mt_garardadi=@mt_garardadi, mt_sayer=@mt_sayer, mt_moamalati=@mt_moamalati, mt_tamalok=@mt_tamalok, mt_ejrayi=@mt_ejrayi," &
                                     " mt_jadid=@mt_jadid, mt_nimasakhte=@mt_nimasakhte, mt_mostamer=@mt_mostamer," &
-                                    " pi_sabt=@pi_sabt, ms_sabt=@ms_sabt, mt_sabt=@mt_sabt," &
+                                    " pi_sabt=@pi_sabt, ms_sabt=@ms_sabt, mt_sabt=@mt_sabt, p_mt_sabt=@p_mt_sabt," &
                                     " p_mt_salshoro=@p_mt_salshoro, p_mt_salpayan=@p_mt_salpayan, p_mt_modateejra=@p_mt_modateejra," &
                                     " p_mt_olaviat=@p_mt_olaviat, p_mt_address=@p_mt_address, p_mt_karfarma=@p_mt_karfarma, p_mt_paymani=@p_mt_paymani, p_mt_amani=@p_mt_amani, p_mt_garardadi=@p_mt_garardadi," &
                                     " p_mt_sayer=@p_mt_sayer, p_mt_moamalati=@p_mt_moamalati, p_mt_tamalok=@p_mt_tamalok, p_mt_ejrayi=@p_mt_ejrayi," &
