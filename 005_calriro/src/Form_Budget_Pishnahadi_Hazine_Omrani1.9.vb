@@ -171,7 +171,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         End If
 
 
-        objDbfunctions.FunQry(" delete from budje_pishnahadi_hazineomrani_manabetamin   where ((pi_manbae_tamin='' or pi_manbae_tamin is null) and (ms_manbae_tamin='' or ms_manbae_tamin is null) and (p_mt_manbae_tamin='' or p_mt_manbae_tamin is null) and (mt_manbae_tamin='' or mt_manbae_tamin is null)) " & noe_filde & "manbae_tamin=N'" & Trim(cm1.Text).Replace("'", "''") & "' and  salmali=" & Trim(id_salmali) & " and code_a='" & code_a _
+        objDbfunctions.FunQry(" delete from budje_pishnahadi_hazineomrani_manabetamin   where ((pi_manbae_tamin='' or pi_manbae_tamin is null) and (ms_manbae_tamin='' or ms_manbae_tamin is null) and (p_mt_manbae_tamin='' or p_mt_manbae_tamin is null) and (mt_manbae_tamin='' or mt_manbae_tamin is null)) and " & noe_filde & "manbae_tamin=N'" & Trim(cm1.Text).Replace("'", "''") & "' and  salmali=" & Trim(id_salmali) & " and code_a='" & code_a _
               & "'  and code_sh='" & code_sh & "' and code_b='" & code_b _
               & "' and code_da='" & code_da & "' and code_dy='" & code_dy _
               & "' and code_g='" & code_g & "' and code_k='" & code_k _
