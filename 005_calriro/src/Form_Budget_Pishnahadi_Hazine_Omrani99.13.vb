@@ -102,7 +102,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
         End If
 
         objDbfunctions.FunQry(" delete from " + "budje_pishnahadi_hazineomrani" + "_manabetamin   where " & _
-        "((pi_manbae_tamin='' or pi_manbae_tamin is null) and (ms_manbae_tamin='' or ms_manbae_tamin is null) and (p_mt_manbae_tamin='' or p_mt_manbae_tamin is null) and (mt_manbae_tamin='' or mt_manbae_tamin is null)) " & noe_filde & "manbae_tamin=N'" + Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim).Replace("'", "''") + "' and " & _
+        "((pi_manbae_tamin='' or pi_manbae_tamin is null) and (ms_manbae_tamin='' or ms_manbae_tamin is null) and (p_mt_manbae_tamin='' or p_mt_manbae_tamin is null) and (mt_manbae_tamin='' or mt_manbae_tamin is null)) and " & noe_filde & "manbae_tamin=N'" + Trim(If(DataGridView1.CurrentRow Is Nothing, "", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)).Replace("'", "''") + "' and " & _
                             " salmali=" + Trim(id_salmali) + " and code_a='" & code_a & "' " + " and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_g='" & code_g & "' and code_k='" & code_k & "' and code_m='" & code_m & "' " + " and code_t='" & code_t & "' and code_t2='" & code_t2 & "'", ClsFunction.DataType.DataTable)
         objDbfunctions.FunQry(" delete from " + "budje_pishnahadi_hazineomrani" + "_amaliatproge  where " & _
            "((pi_amaliat is null or pi_amaliat='0') and (p_mt_amaliat is null or p_mt_amaliat='0') and  (ms_amaliat is null or ms_amaliat='0') and (mt_amaliat is null or mt_amaliat='0')  ) and " & _
