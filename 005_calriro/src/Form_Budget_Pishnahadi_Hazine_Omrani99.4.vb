@@ -303,10 +303,10 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
 
             If dt.Rows.Count > 0 Then
                 TextBoxX10.Text = Val(dt.Rows(0)(0).ToString) + mo_d
-                TextBoxX4.Text = Val(dt.Rows(0)(0).ToString) + mo_h
+                TextBoxX4.Text = Val(dt.Rows(0)(0).ToString) + mo_d
             Else
                 TextBoxX10.Text = mo_d
-                TextBoxX4.Text = mo_h
+                TextBoxX4.Text = mo_d
             End If
 
         End If
