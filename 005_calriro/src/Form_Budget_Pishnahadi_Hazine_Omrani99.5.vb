@@ -231,6 +231,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             sabt_form = True
         End If
         flag = False
+        objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & noe_filde & "'  " & " and CodeKarbar =" & set_data.code & " and salmali=" & Val(set_data.id_salmali) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         dt = objDbfunctions.FunQry_sys(" select *  from FrmFlag where FrmName='" & Me.Name.Trim & noe_filde & "'  " & " and CodeKarbar <>" & set_data.code & "  and code =" & Val(Me.t2.Text) & " and salmali=" & Val(set_data.id_salmali) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             sabt_form = True
