@@ -156,10 +156,10 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
         End Try
 
         ' The row total in cell 5 is the sum of cells 1 to 4, for example 10 + 20 + 30 + 40 = 100.
-        DataGridView1.CurrentRow.Cells(5).Value = Val(DataGridView1.CurrentRow.Cells(1).Value.ToString()) _
-                                               + Val(DataGridView1.CurrentRow.Cells(2).Value.ToString()) _
-                                               + Val(DataGridView1.CurrentRow.Cells(3).Value.ToString()) _
-                                           + Val(DataGridView1.CurrentRow.Cells(4).Value.ToString())
+        DataGridView1.CurrentRow.Cells(5).Value = Val(Replace(DataGridView1.CurrentRow.Cells(1).Value.ToString(), ",", "")) _
+                                               + Val(Replace(DataGridView1.CurrentRow.Cells(2).Value.ToString(), ",", "")) _
+                                               + Val(Replace(DataGridView1.CurrentRow.Cells(3).Value.ToString(), ",", "")) _
+                                           + Val(Replace(DataGridView1.CurrentRow.Cells(4).Value.ToString(), ",", ""))
 
         ' Any exception, such as a cell whose Value is Nothing, leaves the totals row as it was.
         Try
@@ -176,15 +176,15 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 ' Count of 4, so i1 runs from 0 to 2. With only one row the loop does not run and
                 ' every total becomes 0.
                 For i1 As Integer = 0 To DataGridView1.Rows.Count - 2
-                    jamAmalkardHagabl = jamAmalkardHagabl + Val(DataGridView1.Rows(i1).Cells(1).Value.ToString())
+                    jamAmalkardHagabl = jamAmalkardHagabl + Val(Replace(DataGridView1.Rows(i1).Cells(1).Value.ToString(), ",", ""))
 
-                    jamAmalKardMonghaza = jamAmalKardMonghaza + Val(DataGridView1.Rows(i1).Cells(2).Value.ToString())
+                    jamAmalKardMonghaza = jamAmalKardMonghaza + Val(Replace(DataGridView1.Rows(i1).Cells(2).Value.ToString(), ",", ""))
 
-                    jamEtabarBadKol = jamEtabarBadKol + Val(DataGridView1.Rows(i1).Cells(3).Value.ToString())
+                    jamEtabarBadKol = jamEtabarBadKol + Val(Replace(DataGridView1.Rows(i1).Cells(3).Value.ToString(), ",", ""))
 
-                    jamEtebarBadMantagh = jamEtebarBadMantagh + Val(DataGridView1.Rows(i1).Cells(4).Value.ToString())
+                    jamEtebarBadMantagh = jamEtebarBadMantagh + Val(Replace(DataGridView1.Rows(i1).Cells(4).Value.ToString(), ",", ""))
 
-                    jamJamAmalkard = jamJamAmalkard + Val(DataGridView1.Rows(i1).Cells(5).Value.ToString())
+                    jamJamAmalkard = jamJamAmalkard + Val(Replace(DataGridView1.Rows(i1).Cells(5).Value.ToString(), ",", ""))
 
 
                 Next
