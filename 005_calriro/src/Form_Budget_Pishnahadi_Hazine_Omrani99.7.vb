@@ -62,12 +62,13 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
         ' updates that row instead of inserting a new one.
         Dim selCmd As New SqlCommand("SELECT     pi_amaliat  FROM     budje_pishnahadi_hazineomrani_amaliatproge where " & where_amaliat_proge(), Cmd.Connection)
         add_where_amaliat_proge(selCmd)
-        ' If the lookup throws, dt stays empty and the code takes the insert path below.
+        ' If the lookup throws, the error is shown and nothing is saved.
         Try
             Dim da As New SqlDataAdapter(selCmd)
             da.Fill(dt)
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
+            Exit Sub
         End Try
         ' Each stage prefix writes its own columns and every later stage's columns. "pi_" fills
         ' pi, ms, mt and p_mt. "ms_" fills ms, mt and p_mt. "p_mt_" fills mt and p_mt. "mt_" fills
@@ -129,11 +130,12 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
 
 
             Try
-                ' Write errors are not reported. The refresh and clearing after the stage blocks
-                ' run whether or not the row was saved.
+                ' Write errors are shown, and the refresh and clearing after the stage blocks
+                ' run only when the row was saved.
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
+                Exit Sub
             End Try
 
         End If
@@ -183,7 +185,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Try
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
+                Exit Sub
             End Try
         End If
 
@@ -227,7 +230,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Try
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
+                Exit Sub
             End Try
         End If
         If noe_filde = "mt_" Then
@@ -265,7 +269,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Try
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, CType(0, MsgBoxStyle))
+                Exit Sub
             End Try
         End If
 
