@@ -47,9 +47,11 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 Try
                     da_amaliat_proge.Fill(dt_amaliat_proge)
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             End Using
-            ' An exception in Fill is ignored and leaves the table empty. It is then reported here
+            ' An exception in Fill is shown and ends the delete. An empty table is reported here
             ' as a missing operation.
             If dt_amaliat_proge.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "عملیات پروژه فوق موجود نمی باشد", "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -63,9 +65,11 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                     cmd_amaliat_proge.CommandText = " delete from budje_pishnahadi_hazineomrani_amaliatproge  where " & noe_filde & "amaliat=@amaliat and   " & noe_filde & "vahed=@vahed and  " & "salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and code_g=@code_g and code_k=@code_k and code_m=@code_m  and code_t=@code_t and code_t2=@code_t2"
                     cmd_amaliat_proge.CommandType = CommandType.Text
                     Try
-                        ' A failure here is ignored, and the cleanup and grid refresh still run.
+                        ' A failure here is shown, and the cleanup and grid refresh do not run.
                         cmd_amaliat_proge.ExecuteNonQuery()
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
                 If noe_filde = "ms_" Then
@@ -76,6 +80,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                     Try
                         cmd_amaliat_proge.ExecuteNonQuery()
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
                 If noe_filde = "p_mt_" Then
@@ -85,6 +91,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                     Try
                         cmd_amaliat_proge.ExecuteNonQuery()
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
                 If noe_filde = "mt_" Then
@@ -94,6 +102,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                     Try
                         cmd_amaliat_proge.ExecuteNonQuery()
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
                 ' Runs after the stage step so that a row just cleared is also removed. It deletes
@@ -104,6 +114,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 Try
                     cmd_amaliat_proge.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 ' Refreshes the grid, then resets the selection to zero. A second delete then has
