@@ -8,7 +8,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
     Inherits System.Windows.Forms.Form
 
     Private Sub edit_k()
-        If ToolStripButton1.Enabled = True Then Exit Sub
+        If ToolStripButton1.Enabled = False Then Exit Sub
         Dim dt As New DataTable
         Dim dt2 As New DataTable
 
