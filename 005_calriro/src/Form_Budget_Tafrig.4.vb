@@ -251,10 +251,10 @@ Partial Public Class Form_Budget_Tafrig
         Dim mab121 As Double = 0
         If rs9.Rows.Count > 0 Then
             aShya.SetParameterValue("mab20", Math.Round(Val(rs9.Rows(0).Item(0).ToString) / TagsimArgamTafrig) + mabmande)
-            ' mab121 keeps rs9's raw sum, before division by TagsimArgamTafrig and without
-            ' mabmande. After the budje_masaref adjustments below it is passed as mab23, so mab23
-            ' and mab20 are on different scales.
-            mab121 = Val(rs9.Rows(0).Item(0).ToString)
+            ' mab121 keeps rs9's sum divided by TagsimArgamTafrig, without mabmande. After the
+            ' budje_masaref adjustments below it is passed as mab23, on the same scale as
+            ' mab20.
+            mab121 = Math.Round(Val(rs9.Rows(0).Item(0).ToString) / TagsimArgamTafrig)
         Else : aShya.SetParameterValue("mab20", 0)
         End If
         If rs17.Rows.Count > 0 Then
@@ -298,10 +298,9 @@ Partial Public Class Form_Budget_Tafrig
         If rs26.Rows.Count > 0 Then
             ' mab35 adds three separately rounded totals, for code_k 1, 2 and 3, so it can differ
             ' from one rounded total and excludes any other code_k. mab38 comes from rs26, the
-            ' total over all code_k. Unlike the other budget figures, mab38 is divided by
-            ' TagsimArgamTafrig.
+            ' total over all code_k. Like the other budget figures, mab38 is divided by 1.
             aShya.SetParameterValue("mab35", Math.Round(Val(rs23.Rows(0).Item(0).ToString) / 1) + Math.Round(Val(rs24.Rows(0).Item(0).ToString) / 1) + Math.Round(Val(rs25.Rows(0).Item(0).ToString) / 1))
-            aShya.SetParameterValue("mab38", Math.Round(Val(rs26.Rows(0).Item(0).ToString) / TagsimArgamTafrig))
+            aShya.SetParameterValue("mab38", Math.Round(Val(rs26.Rows(0).Item(0).ToString) / 1))
         Else : aShya.SetParameterValue("mab35", 0)
             aShya.SetParameterValue("mab38", 0)
         End If
@@ -389,8 +388,8 @@ Partial Public Class Form_Budget_Tafrig
         Else : aShya.SetParameterValue("mab8", 0)
             aShya.SetParameterValue("mab46", 0)
         End If
-        If c11.SelectedIndex = 0 Or c11.SelectedIndex = 4 Then
-            ' NoeB is set only for indices 0, 4 and 1.
+        If c11.SelectedIndex = 0 Or c11.SelectedIndex = 2 Or c11.SelectedIndex = 4 Then
+            ' NoeB is set only for indices 0, 2, 4 and 1.
             aShya.SetParameterValue("NoeB", "بودجه مصوب")
         End If
         If c11.SelectedIndex = 1 Then
