@@ -453,12 +453,13 @@ Partial Public Class Form_Budget_Tafrig
             End If
 
             cmd_r.SelectCommand.Parameters.AddWithValue("@TagsimArgam", TagsimArgamTafrig)
-            ' Fill errors are swallowed. dt88 then holds only what was loaded before the error,
-            ' the revenue rows are skipped, and the expense section still runs.
+            ' A Fill error shows its message and stops the method, so no report is built from
+            ' partial revenue rows.
             Try
                 cmd_r.Fill(dt88)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Dim jameMazadMosavb_k As Decimal = 0
@@ -536,7 +537,7 @@ Partial Public Class Form_Budget_Tafrig
                             RepDt.Tables("tafrig").Rows.Add(Trim(dt88.Rows(i).Item(0).ToString), Val(dt88.Rows(i).Item(1).ToString) + jameMazadMosavb_k, Val(dt88.Rows(i).Item(5).ToString) + mazad_a, Val(dt88.Rows(i).Item(6).ToString) + mazad_o, "", 0, 0, 0, cnt_r, Trim(dt88.Rows(i).Item(4).ToString), "")
                             jam1 = jam1 + Val(dt88.Rows(i).Item(1).ToString) + jameMazadMosavb_k : jam2 = jam2 + Val(dt88.Rows(i).Item(5).ToString) + mazad_a : jam3 = jam3 + Val(dt88.Rows(i).Item(6).ToString) + mazad_o
 
-                            jame_kol = jame_kol + Val(dt88.Rows(i).Item(1).ToString) + jameMazadMosavb_k : sumJd = sumJd + Val(dt88.Rows(i).Item(2).ToString) + jameMazadMosavb_k : sumOd = sumOd + Val(dt88.Rows(i).Item(3).ToString) + jameMazadMosavb_k
+                            jame_kol = jame_kol + Val(dt88.Rows(i).Item(1).ToString) + jameMazadMosavb_k : sumJd = sumJd + Val(dt88.Rows(i).Item(2).ToString) + mazad_a : sumOd = sumOd + Val(dt88.Rows(i).Item(3).ToString) + mazad_o
 
 
                         Else
