@@ -172,11 +172,12 @@ Partial Public Class Form_Budget_Tafrig
             End If
             DataAdapter.SelectCommand.Parameters.AddWithValue("@TagsimArgam", TagsimArgamTafrig)
             Try
-                ' If Fill throws, the exception is dropped, and the report is bound to whatever
-                ' rows arrived, possibly none.
+                ' If Fill throws, the error is shown and the sub ends without a report.
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -208,11 +209,12 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 ' This prints one copy, collated, pages 1 to 1000.
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
 
         If c11.SelectedIndex = 1 And c21.SelectedIndex = 0 Then
@@ -276,10 +278,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         If c11.SelectedIndex = 2 And c21.SelectedIndex = 0 Then
 
@@ -340,10 +343,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         If c11.SelectedIndex = 3 And c21.SelectedIndex = 0 Then
 
@@ -407,10 +411,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
 
         If (c11.SelectedIndex = 0 Or c11.SelectedIndex = 4) And c21.SelectedIndex = 1 Then
@@ -489,10 +494,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         If c11.SelectedIndex = 1 And c21.SelectedIndex = 1 Then
 
@@ -565,10 +571,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         If c11.SelectedIndex = 2 And c21.SelectedIndex = 1 Then
 
@@ -641,10 +648,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         If c11.SelectedIndex = 3 And c21.SelectedIndex = 1 Then
 
@@ -716,10 +724,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
         ' This path runs after the stage checks above. When NoeMali is 1 and salmali is at least
         ' 1399, form11sh99 produces the report and nothing below runs.
@@ -766,7 +775,8 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(data1_b)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Dim k As Integer = 0
             Dim sum1_j, sum1_k, sum1_o As Decimal
@@ -990,10 +1000,11 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpr
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rpr.Dispose() : Exit Sub
                 rpr.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            rpr.Dispose()
         End If
     End Sub
 
