@@ -16,7 +16,7 @@ Partial Public Class Form_ChapChek1
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        Dim dt As DataTable
+        ' dt is the form's own, which h_date reads the cheque's date from.
         Dim k As String
         Dim g As Integer
         Dim y As Integer
@@ -132,6 +132,7 @@ Partial Public Class Form_ChapChek1
             Me.CrystalReportViewer1.ReportSource = rptMF
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
