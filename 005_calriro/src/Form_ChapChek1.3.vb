@@ -144,10 +144,9 @@ Partial Public Class Form_ChapChek1
 
                             CMD.Connection = ClsFunction.setcon()
 
-                            ' The filter uses code_g, code_m, code_t, code_t2, fiscal year and
-                            ' unit, without code_2 or code_k. Every row matching those gets these
-                            ' positions.
-                            CMD.CommandText = " update moshakhasat_chek set nomode=@nomode,v_ch=@v_ch,h_ch=@h_ch,v_mab_a=@v_mab_a,h_mab_a=@h_mab_a,v_mab_h=@v_mab_h,h_mab_h=@h_mab_h,v_date_a=@v_date_a,h_date_a=@h_date_a,v_date_h=@v_date_h, h_date_h=@h_date_h,v_vagh=@v_vagh,h_vagh=@h_vagh  where code_g=@code_g and code_t=@code_t and code_t2=@code_t2 and code_m=@code_m and code_t=@code_t and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+                            ' The filter uses code_2, fiscal year and unit, the same keys as the
+                            ' existence check. The account codes are written with the positions.
+                            CMD.CommandText = " update moshakhasat_chek set nomode=@nomode,v_ch=@v_ch,h_ch=@h_ch,v_mab_a=@v_mab_a,h_mab_a=@h_mab_a,v_mab_h=@v_mab_h,h_mab_h=@h_mab_h,v_date_a=@v_date_a,h_date_a=@h_date_a,v_date_h=@v_date_h, h_date_h=@h_date_h,v_vagh=@v_vagh,h_vagh=@h_vagh,code_g=@code_g,code_k=@code_k,code_m=@code_m,code_t=@code_t,code_t2=@code_t2  where code_2=@code_2 and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
                             CMD.CommandType = CommandType.Text
                             CMD.Parameters.AddWithValue("@nomode", Trim(ComboBox2.Text))
                             CMD.Parameters.AddWithValue("@v_ch", v_ch)
@@ -167,6 +166,8 @@ Partial Public Class Form_ChapChek1
                             CMD.Parameters.AddWithValue("@code_t2", code_t2)
                             CMD.Parameters.AddWithValue("@code_m", code_m)
                             CMD.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+                            CMD.Parameters.AddWithValue("@code_k", code_k)
+                            CMD.Parameters.AddWithValue("@code_2", Val(TextBox1.Text))
                             CMD.Parameters.AddWithValue("@code_a", dt_da.Rows(ii).Item("code_a").ToString)
                             CMD.Parameters.AddWithValue("@code_sh", dt_da.Rows(ii).Item("code_sh").ToString)
                             CMD.Parameters.AddWithValue("@code_b", dt_da.Rows(ii).Item("code_b").ToString)
@@ -324,12 +325,12 @@ Partial Public Class Form_ChapChek1
             rp.ReportDefinition.Sections(0).ReportObjects.Item(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
 
             left1 = start_left + Int(Val(h_date_h) * 566.82572)
-            ' Printing goes through Form_gozaresh's viewer. Any failure in layout or printing is
-            ' swallowed, so nothing prints and no message appears.
+            ' Printing goes through Form_gozaresh's viewer. Any failure in layout or printing
+            ' shows its message.
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.CrystalReportViewer1.PrintReport()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
