@@ -75,7 +75,7 @@ Partial Public Class Form_ChapChek1
                 vagh = "خودتان جهت واریز بحساب شماره " + ir + Trim(dt.Rows(0)("ShomareSheba").ToString) + " بنام " + Trim(dt.Rows(0)(2).ToString) + " نزد بانک " + Trim(dt.Rows(0)("Nazadebank").ToString) + " انتقال بطریق حواله پایا بابت " + Trim(dt.Rows(0)("sharh_articl").ToString) + "###"
             End If
             cry.SetParameterValue("vagh", vagh)
-            ' Any error while placing or printing ends the method with no message.
+            ' Any error while placing or printing ends the method after showing its message.
             Try
                 ' Report objects are addressed by index, not name, so reordering the fields in the
                 ' report moves the wrong object. Index 5 is the figure, 4 the date_a field, 3 the
@@ -112,7 +112,7 @@ Partial Public Class Form_ChapChek1
                 Form_gozaresh.CrystalReportViewer1.PrintReport()
 
             Catch ex As Exception
-
+                System.Windows.Forms.MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -197,7 +197,7 @@ Partial Public Class Form_ChapChek1
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
