@@ -98,7 +98,7 @@ Partial Public Class Form_ChapChek1
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cr
                 Form_gozaresh.CrystalReportViewer1.PrintReport()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
 
@@ -199,7 +199,7 @@ Partial Public Class Form_ChapChek1
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cr
                 Form_gozaresh.CrystalReportViewer1.PrintReport()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
