@@ -26,6 +26,7 @@ Partial Public Class Form_ChapChek1
             strNumber = "0" & strNumber
         Next j
         K = Int(L / 3 + 0.99)
+        If K > 4 Then K = 4
         For j = 1 To K
             Norm(4 - j + 1) = Val(Mid(strNumber, 3 * (4 - j) + 1, 3))
         Next j
@@ -238,7 +239,12 @@ Partial Public Class Form_ChapChek1
     Sub printNew()
         Try
             ' The old report is detached before the new query runs.
+            Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
             CrystalReportViewer1.ReportSource = Nothing
+            If oldReport IsNot Nothing Then
+                oldReport.Close()
+                oldReport.Dispose()
+            End If
         Catch ex As Exception
 
         End Try
@@ -315,11 +321,11 @@ Partial Public Class Form_ChapChek1
             Dim aa As Integer = a + Int(Val(h_date_h) * 566.82572)
 
 
-            ' Any exception above, including an empty result at dt.Rows(0), is swallowed and the
-            ' viewer stays empty with no message.
+            ' Any exception above, including an empty result at dt.Rows(0), leaves the viewer
+            ' empty and its message is shown to the user.
             CrystalReportViewer1.ReportSource = myreport
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
