@@ -83,8 +83,8 @@ Partial Public Class Form_ChapChek1a
 
             End If
             car.SetParameterValue("vagh", v_i)
-            ' Any failure while placing fields or printing is caught and dropped, so the method
-            ' ends without a message.
+            ' Any failure while placing fields or printing is caught and shown to the user in a
+            ' message.
             Try
                 Dim p3, p2, p1, x5, x4, x3, x2, x1 As String
                 ' Report objects are addressed by index: 5 is the figure amount, 4 is the figure
@@ -126,7 +126,7 @@ Partial Public Class Form_ChapChek1a
                 Form_gozaresh.CrystalReportViewer1.PrintReport()
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
         End If
@@ -221,7 +221,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
