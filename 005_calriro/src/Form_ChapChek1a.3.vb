@@ -150,11 +150,11 @@ Partial Public Class Form_ChapChek1a
 
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
-            ' Any failure while placing or printing is caught with nothing shown, so no cheque
-            ' prints.
+            ' Any failure while placing or printing is caught and shown to the user in a
+            ' message box.
             Form_gozaresh.CrystalReportViewer1.PrintReport()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -249,7 +249,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.CrystalReportViewer1.PrintReport()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
