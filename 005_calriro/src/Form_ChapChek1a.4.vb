@@ -101,7 +101,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -184,8 +184,8 @@ Partial Public Class Form_ChapChek1a
 
         Report2.SetParameterValue("vagh", s_23)
 
-        ' Any exception while placing or printing ends the method silently, so nothing is printed
-        ' and no message is shown.
+        ' Any exception while placing or printing ends the method, so nothing is printed and the
+        ' error message is shown.
         Try
             Dim report_O1 As String = Report2.ReportDefinition.Sections(0).ReportObjects(0).Name
             Dim report_O2 As String = Report2.ReportDefinition.Sections(0).ReportObjects(1).Name
@@ -226,7 +226,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
