@@ -109,6 +109,7 @@ Partial Public Class Form_ChapChek1a
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
