@@ -58,7 +58,7 @@ Partial Public Class Form_ChapChek1a
                 v_vagh = Val(MaskedTextBox6.Text)
                 h_vagh = Val(MaskedTextBox5.Text)
             End If
-            If Trim(ComboBox1.Text) = Trim(ComboBox1.Items.Item(5)) Then
+            If Trim(ComboBox1.Text) = Trim(ComboBox1.Items.Item(6)) Then
                 v_ShMelli = Val(MaskedTextBox6.Text)
                 h_ShMelli = Val(MaskedTextBox5.Text)
             End If
@@ -131,7 +131,7 @@ Partial Public Class Form_ChapChek1a
                             sqlc1.Connection = ClsFunction.setcon()
                             sqlc1.CommandText = " update moshakhasat_chek set " & "      v_shmali=@v_shmali,h_shmali=@h_shmali,nomode=@nomode,v_ch=@v_ch,h_ch=@h_ch,v_mab_a=@v_mab_a,h_mab_a=@h_mab_a,v_mab_h=@v_mab_h,h_mab_h=@h_mab_h,v_date_a=@v_date_a,h_date_a=@h_date_a,v_date_h=@v_date_h," _
 & " h_date_h=@h_date_h,v_vagh=@v_vagh,h_vagh=@h_vagh " _
-& " where code_g=@code_g and code_t=@code_t and code_t2=@code_t2 and code_m=@code_m and code_t=@code_t and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+& " where code_g=@code_g and code_k=@code_k and code_2=@code_2 and code_t=@code_t and code_t2=@code_t2 and code_m=@code_m and code_t=@code_t and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
                             sqlc1.CommandType = CommandType.Text
                             sqlc1.Parameters.AddWithValue("@v_shmali", v_ShMelli)
                             sqlc1.Parameters.AddWithValue("@h_shmali", h_ShMelli)
@@ -152,6 +152,8 @@ Partial Public Class Form_ChapChek1a
                             sqlc1.Parameters.AddWithValue("@code_t", code_t)
                             sqlc1.Parameters.AddWithValue("@code_t2", code_t2)
                             sqlc1.Parameters.AddWithValue("@code_m", code_m)
+                            sqlc1.Parameters.AddWithValue("@code_k", code_k)
+                            sqlc1.Parameters.AddWithValue("@code_2", Val(TextBox1.Text))
                             sqlc1.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
                             sqlc1.Parameters.AddWithValue("@code_a", dt.Rows(r_d).Item("code_a").ToString)
                             sqlc1.Parameters.AddWithValue("@code_sh", dt.Rows(r_d).Item("code_sh").ToString)
@@ -313,12 +315,12 @@ Partial Public Class Form_ChapChek1a
             Dim rightMOB As Integer
             rightMOB = Int(h_Dif_date_a2 + Val(h_date_h) * 566.82572)
 
-            ' Any failure while placing objects or printing is caught and dropped without a
+            ' Any failure while placing objects or printing is caught and shown in a
             ' message.
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.CrystalReportViewer1.PrintReport()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
