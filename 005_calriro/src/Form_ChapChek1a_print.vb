@@ -164,7 +164,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -302,7 +302,7 @@ Partial Public Class Form_ChapChek1a
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
