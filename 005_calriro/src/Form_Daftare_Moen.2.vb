@@ -38,7 +38,7 @@ Partial Public Class Form_Daftare_Moen
     End Sub
 
     Private Sub TextBoxX1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.Enter, TextBox6.Enter
-        Me.ActiveControl = Button1
+        Me.ActiveControl = TextBox5
     End Sub
 
     Private Sub ComboBox7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox7.SelectedIndexChanged
@@ -133,12 +133,11 @@ Partial Public Class Form_Daftare_Moen
     ''' with dates reloaded and TextBox1 and TextBox2 cleared.
     ''' </summary>
     Private Sub reset()
+        ' Set before the toggles, since its SelectedIndexChanged checks RadioButton1.
+        ComboBox7.SelectedIndex = 0
         RadioButton2.Checked = True
         RadioButton1.Checked = True
         RadioButton2.Checked = True
-        ' If ComboBox7 was not already at index 0, this raises its SelectedIndexChanged, which
-        ' checks RadioButton1 and so leaves the form in voucher-number mode instead.
-        ComboBox7.SelectedIndex = 0
         TextBox5.Clear()
         TextBox6.Clear()
         TextBox7.Clear()

@@ -726,6 +726,7 @@ Partial Class Form_Daftare_Moen
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(206, 21)
         Me.TextBox6.TabIndex = 12
+        Me.TextBox6.TabStop = False
         Me.TextBox6.type = calriro.fensaroTexbox.type.Normal
         Me.TextBox6.WatermarkText = "انتخاب حساب با کلیک روی آیکن"
         '
