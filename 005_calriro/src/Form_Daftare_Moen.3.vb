@@ -14,7 +14,7 @@ Partial Public Class Form_Daftare_Moen
         If Not IsNumeric(Replace(TextBox8.Text, ",", "")) Then Exit Sub
         ' Example: 1234567 shows as 1,234,567; the pattern has no decimal places, so fractions are
         ' rounded away.
-        TextBox8.Text = Format(CDec(Replace(TextBox8.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        TextBox8.Text = Format(CDec(Replace(TextBox8.Text, ",", "")), "###,###,###,###,###,###,###,##0")
         ' Keeps the caret at the end after Text is reassigned.
         TextBox8.SelectionStart = Len(TextBox8.Text)
     End Sub
