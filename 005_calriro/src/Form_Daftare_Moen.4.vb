@@ -159,10 +159,20 @@ Partial Public Class Form_Daftare_Moen
                 ' row's name.
                 Me.SaveFileDialog1.FileName = ""
                 If Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(7).Value = True Then
-                    ' Unlike printing, the export loop runs no access check before exporting.
+                    ' As with printing, each ticked account is checked for access before exporting.
                     g = Val(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(4).Value.ToString)
                     k = Val(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(5).Value.ToString)
                     m = Val(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(6).Value.ToString)
+                    Dim dt As New DataTable
+                    dt = objDbfunctions.FunQry("select code_k from DatstrasiHesab where  IdKarbar='" & Replace(set_data.code, "'", "''") & "'" & _
+                        " and  (('" & g & "'=code_g and '" & k & "'=code_k  and code_m=0 ) " & _
+                                               "or ('" & g & "'=code_g and '" & k & "'=code_k and '" & m & "'=code_m and code_t=0 ))", ClsFunction.DataType.DataTable)
+                    If dt.Rows.Count > 0 Then
+                        ShowMessage(1, "امکان مشاهده حساب فوق تعریف نشده است", "خطا" _
+                                              , Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error _
+                                              , Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
+                    End If
 
                     TextBox5.Text = Trim(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(0).Value.ToString)
                     TextBox6.Text = Trim(Form_entakhab_hasab_moein.DataGridView1.GetRow(i).Cells(1).Value.ToString)
@@ -175,7 +185,10 @@ Partial Public Class Form_Daftare_Moen
                 End If
             Next
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا" _
+                        , Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error _
+                     , Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' If no row was ticked, the account already on the form is exported instead. This needs a
         ' name in TextBox5 and a g above 0 from an earlier pick.
