@@ -50,7 +50,7 @@ Partial Public Class Form_Daftare_Vabaste1
             If Form_Kh_Pardakht1.Visible = True Then
                 ' With Noe = 1 the account part comes from Form_Kh_Daryaft2, not from
                 ' Form_Kh_Pardakht1. Only the sub-account part comes from Form_Kh_Pardakht1. t12
-                ' is not assigned in this branch.
+                ' also comes from Form_Kh_Daryaft2 in this branch.
                 If Form_Kh_Pardakht1.Noe = 1 Then
                     TextBoxX2.Text = Trim(Form_Kh_Daryaft2.t10.Text)
                     TextBoxX1.Text = Trim(Form_Kh_Daryaft2.t9.Text)
@@ -59,6 +59,7 @@ Partial Public Class Form_Daftare_Vabaste1
                     k1 = Form_Kh_Daryaft2.code_k_daramad
                     m1 = Form_Kh_Daryaft2.code_m_daramad
                     t1 = Form_Kh_Daryaft2.code_t_daramad
+                    t12 = Form_Kh_Daryaft2.code_t2_daramad
                     TextBox5.Text = Trim(Form_Kh_Pardakht1.t11.Text)
                     TextBox6.Text = Trim(Form_Kh_Pardakht1.t12.Text)
                     g = Form_Kh_Pardakht1.code_gv_daramad
@@ -247,10 +248,10 @@ Partial Public Class Form_Daftare_Vabaste1
                 cm3 = Val(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(22).Value.ToString)
 
                 Dim DtMo As New DataTable
-                ' The name is looked up with the codes just read. Unlike the other zirgroh_vabaste
-                ' queries, this one does not filter on code_a, code_sh or code_b. If nothing
+                ' The name is looked up with the codes just read. Like the other zirgroh_vabaste
+                ' queries, this one filters on code_a, code_sh and code_b. If nothing
                 ' matches, TextBox6 keeps its earlier text.
-                DtMo = objDbfunctions.FunQry("select name_m from zirgroh_vabaste where  salmali=" & Trim(id_salmali) & "    and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_groh='" & g & "'  and code_m='" & z & "'   and code_m1='" & cm1 & "'   and code_m2='" & cm2 & "'    and code_m3='" & cm3 & "'  ", ClsFunction.DataType.DataTable)
+                DtMo = objDbfunctions.FunQry("select name_m from zirgroh_vabaste where  salmali=" & Trim(id_salmali) & "    and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_groh='" & g & "'  and code_m='" & z & "'   and code_m1='" & cm1 & "'   and code_m2='" & cm2 & "'    and code_m3='" & cm3 & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "'  ", ClsFunction.DataType.DataTable)
                 If DtMo.Rows.Count > 0 Then
                     TextBox6.Text = Trim(DtMo.Rows(0).Item(0).ToString)
                 End If
