@@ -91,8 +91,8 @@ Partial Public Class Form_Daftare_Vabaste1
                     SaveFileDialog1.FileName = ""
                     If Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(11).Value = True Then
                         ' These are implicit string-to-Integer conversions. An empty or
-                        ' non-numeric cell throws, which ends the whole run through the caller's
-                        ' empty Catch.
+                        ' non-numeric cell throws, which ends the whole run and is reported by
+                        ' the caller's Catch.
                         g1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(6).Value.ToString())
                         k1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(7).Value.ToString())
                         m1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(8).Value.ToString())
@@ -159,14 +159,14 @@ Partial Public Class Form_Daftare_Vabaste1
 
         ' Only this combination uses Form_entakhab_hasab_vabaste1, with its check box in column 6.
         ' Every other case uses Form_entakhab_hasab_vabaste11, with its check box in column 5. Any
-        ' exception from ErsalExcil2 is dropped here, so a failure part-way through shows neither
-        ' an error nor the completion message.
+        ' exception from ErsalExcil2 is shown here as an error, and the completion message is not
+        ' shown.
         If set_narmafzar.NoeMali = 1 And set_data.salmali >= 1399 Then
             Try
                 ErsalExcil2()
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Nothing)
             End Try
         Else
             Dim avali1 As Boolean = False
@@ -225,8 +225,8 @@ Partial Public Class Form_Daftare_Vabaste1
                     .Title = "ارسال به اکسل"
 
                 End With
-                ' A failure here skips the remaining exports, but the completion message below is
-                ' still shown.
+                ' A failure here skips the remaining exports and is reported instead of the
+                ' completion message below.
                 Try
 
 
@@ -235,7 +235,7 @@ Partial Public Class Form_Daftare_Vabaste1
                             SaveFileDialog1.FileName = ""
                             If Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(11).Value = True Then
                                 ' An empty or non-numeric cell throws here, and the Catch below
-                                ' swallows it.
+                                ' reports it.
                                 g1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(6).Value.ToString())
                                 k1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(7).Value.ToString())
                                 m1 = Trim(Form_entakhab_hasab_asli.DataGridView1.GetRow(j).Cells(8).Value.ToString())
@@ -281,7 +281,8 @@ Partial Public Class Form_Daftare_Vabaste1
                         Next
                     End If
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Nothing)
+                    Exit Sub
                 End Try
                 ' This runs after the loops, so TextBox5 and TextBox6 still hold the values of the
                 ' last checked subsidiary row.
