@@ -58,7 +58,9 @@ Partial Public Class Form_DaramadTax
             Try
                 da1.Fill(ds_R.Tables("dehyari"))
 
-            Catch
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
 
 
@@ -67,7 +69,7 @@ Partial Public Class Form_DaramadTax
             AddDaramadParameters(da2.SelectCommand)
             Dim dt2 As New DataTable
             Try
-                da2.Fill(ds_R.Tables("DaramadTax1"))
+                da2.Fill(ds_R, "DaramadTax1")
 
             Catch
             End Try
@@ -96,7 +98,7 @@ Partial Public Class Form_DaramadTax
             AddDaramadParameters(da3.SelectCommand)
             Dim dt3 As New DataTable
             Try
-                da3.Fill(ds_R.Tables("DaramadTax2"))
+                da3.Fill(ds_R, "DaramadTax2")
 
             Catch
             End Try
@@ -155,6 +157,7 @@ Partial Public Class Form_DaramadTax
                     objRpt.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
             End Try
 
         End If
@@ -192,7 +195,7 @@ Partial Public Class Form_DaramadTax
             AddDaramadParameters(da2.SelectCommand)
             Dim dt2 As New DataTable
             Try
-                da2.Fill(ds_R.Tables("DaramadTax1"))
+                da2.Fill(ds_R, "DaramadTax1")
 
             Catch
             End Try
@@ -217,7 +220,7 @@ Partial Public Class Form_DaramadTax
             AddDaramadParameters(da3.SelectCommand)
             Dim dt3 As New DataTable
             Try
-                da3.Fill(ds_R.Tables("DaramadTax2"))
+                da3.Fill(ds_R, "DaramadTax2")
 
             Catch
             End Try
@@ -264,6 +267,7 @@ Partial Public Class Form_DaramadTax
                     objRpt2.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
             End Try
 
         End If
