@@ -46,11 +46,11 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adp2.SelectCommand)
         Dim tbl2 As New DataTable
         Try
-            ' Fill errors are swallowed, so a failed query leaves its table empty and the report
-            ' still runs.
+            ' A failed fill is reported and the report is not run.
             adp2.Fill(ds.Tables("dehyari"))
-        Catch
-
+        Catch ex As Exception
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         sqlq = " select  * from  DaramadTax1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
@@ -58,10 +58,10 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adp1.SelectCommand)
         Dim tbl1 As New DataTable
         Try
-            adp1.Fill(ds.Tables("DaramadTax1"))
-        Catch
-
-
+            adp1.Fill(ds, "DaramadTax1")
+        Catch ex As Exception
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Try
@@ -96,9 +96,10 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adp.SelectCommand)
         Dim tbl As New DataTable
         Try
-            adp.Fill(ds.Tables("DaramadTax2"))
-        Catch
-
+            adp.Fill(ds, "DaramadTax2")
+        Catch ex As Exception
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         sqlq = " select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
@@ -106,6 +107,8 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adpb.SelectCommand)
         Dim tblb As New DataTable
         Try
+            ' The stored accounts do not meet the typed table's constraints, so Fill loads them
+            ' and then raises ConstraintException; that one is not reported.
             adpb.Fill(ds.Tables("code_hasab"))
         Catch
         End Try
@@ -178,7 +181,7 @@ Partial Public Class Form_DaramadTax
                 rep.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -217,6 +220,7 @@ Partial Public Class Form_DaramadTax
                 My.Forms.Form_sanad_ha1a.print_SanadHazine(False)
                 My.Forms.Form_sanad_ha1a.TextBox1.Text = ""
             Catch eww As Exception
+                ShowMessage(1, eww.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Try
                     ' The last fallback only clears the number, so the shared form is not left
                     ' showing this document.
@@ -289,7 +293,7 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adp1.SelectCommand)
         Dim tbl1 As New DataTable
         Try
-            adp1.Fill(ds.Tables("DaramadTax1"))
+            adp1.Fill(ds, "DaramadTax1")
         Catch
 
 
@@ -324,7 +328,7 @@ Partial Public Class Form_DaramadTax
         AddSelectParameters(adp.SelectCommand)
         Dim tbl As New DataTable
         Try
-            adp.Fill(ds.Tables("DaramadTax2"))
+            adp.Fill(ds, "DaramadTax2")
         Catch
 
         End Try
@@ -372,7 +376,7 @@ Partial Public Class Form_DaramadTax
                 rep.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
