@@ -20,6 +20,8 @@ Partial Public Class Form_DaramadTax
                 con.Open()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         Dim cmb2 As SqlClient.SqlDataAdapter
         Dim data As New DataSetSoratRiz
@@ -33,8 +35,10 @@ Partial Public Class Form_DaramadTax
         cmb = New SqlClient.SqlDataAdapter(" select  * from  DaramadTax1  where     code_s='" & Val(TextBox1.Text) & "'  and   salmali='" & id_salmali & "'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", con)
         Dim dtab1 As New DataTable
         Try
-            cmb.Fill(data.Tables("DaramadTax1"))
+            cmb.Fill(data, "DaramadTax1")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         Try
             DataGridView1.EndEdit()
@@ -54,7 +58,7 @@ Partial Public Class Form_DaramadTax
         cmb4 = New SqlClient.SqlDataAdapter(sql, con)
         Dim dtab3 As New DataTable
         Try
-            cmb4.Fill(data.Tables("DaramadTax2"))
+            cmb4.Fill(data, "DaramadTax2")
         Catch ex As Exception
         End Try
         Dim cmb3 As SqlClient.SqlDataAdapter
@@ -114,6 +118,7 @@ Partial Public Class Form_DaramadTax
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub گواهیکارگریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گواهیکارگریToolStripMenuItem.Click
@@ -142,7 +147,7 @@ Partial Public Class Form_DaramadTax
         cmb = New SqlClient.SqlDataAdapter(" select  * from  DaramadTax1  where     code_s='" & Val(TextBox1.Text) & "'  and   salmali='" & id_salmali & "'  and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", con)
         Dim dtab1 As New DataTable
         Try
-            cmb.Fill(data.Tables("DaramadTax1"))
+            cmb.Fill(data, "DaramadTax1")
         Catch ex As Exception
         End Try
         Try
@@ -173,7 +178,7 @@ Partial Public Class Form_DaramadTax
         cmb4 = New SqlClient.SqlDataAdapter(sql, con)
         Dim dtab3 As New DataTable
         Try
-            cmb4.Fill(data.Tables("DaramadTax2"))
+            cmb4.Fill(data, "DaramadTax2")
         Catch ex As Exception
         End Try
         Dim cmb3 As SqlClient.SqlDataAdapter
@@ -230,6 +235,7 @@ Partial Public Class Form_DaramadTax
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
