@@ -42,7 +42,9 @@ Partial Public Class Form_DaramadTax
                 Fensaro.set_data.con.Open()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            report.Dispose()
+            Exit Sub
         End Try
         ds_rp = New DataSetSoratRiz
         da_rp51 = New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -51,10 +53,13 @@ Partial Public Class Form_DaramadTax
         dt52 = New DataTable
         Try
             ' Each Fill targets a DataSetSoratRiz table by name. These names must match the tables
-            ' the report reads after SetDataSource.
+            ' the report reads after SetDataSource. The dataset has no DaramadTax1 or DaramadTax2,
+            ' so those two are filled by name and added to it.
             da_rp51.Fill(ds_rp.Tables("dehyari"))
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            report.Dispose()
+            Exit Sub
         End Try
         da_rp52 = New SqlClient.SqlDataAdapter(" select  * from  DaramadTax1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
         ' Val keeps only the leading number. "12a" is sent as "12", and an empty box is sent as
@@ -66,9 +71,11 @@ Partial Public Class Form_DaramadTax
         dt61 = New DataTable
 
         Try
-            da_rp52.Fill(ds_rp.Tables("DaramadTax1"))
+            da_rp52.Fill(ds_rp, "DaramadTax1")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            report.Dispose()
+            Exit Sub
         End Try
         Try
             ' EndEdit commits a pending checkbox edit so that column 1 shows the latest click
@@ -93,9 +100,11 @@ Partial Public Class Form_DaramadTax
 
         dt7 = New DataTable
         Try
-            da_rp61.Fill(ds_rp.Tables("DaramadTax2"))
+            da_rp61.Fill(ds_rp, "DaramadTax2")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            report.Dispose()
+            Exit Sub
         End Try
         da_rp7 = New SqlClient.SqlDataAdapter(" select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
         da_rp7.SelectCommand.Parameters.AddWithValue("@salmali", CStr(id_salmali))
@@ -104,6 +113,8 @@ Partial Public Class Form_DaramadTax
         dt7 = New DataTable
 
         Try
+            ' The stored accounts do not meet the typed table's constraints, so Fill loads them
+            ' and then raises ConstraintException; that one is not reported.
             da_rp7.Fill(ds_rp.Tables("code_hasab"))
 
         Catch ex As Exception
@@ -146,6 +157,10 @@ Partial Public Class Form_DaramadTax
                 report.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            report.Close()
+            report.Dispose()
         End Try
 
     End Sub
