@@ -19,10 +19,9 @@ Partial Public Class Form_DaramadTax
             ' stays inside its quoted SQL literal. id_salmali and the code_a…code_dy values are
             ' concatenated as they are.
             dtab2 = objDbfunctions.FunQry(" select code_g,name_g,code_hk,name_k,code_hm,name_m,code_ht,name_t,code_h_t2,name_t2,name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & CellText(14) & "'and code_k='" & CellText(15) & "'and code_m='" & CellText(16) & "'and code_t='" & CellText(17) & "' and code_t2='" & CellText(18) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
-            ' The listbox is cleared and refilled only when the account row is found. Otherwise it
-            ' keeps the lines shown for the previous row.
+            ' The listbox is always cleared and is refilled only when the account row is found.
+            ListBox1.Items.Clear()
             If dtab2.Rows.Count > 0 Then
-                ListBox1.Items.Clear()
                 ListBox1.Items.Add("گروه : " & Trim(dtab2.Rows(0).Item(0).ToString) & " - " & Trim(dtab2.Rows(0).Item(1).ToString))
                 ListBox1.Items.Add("کل : " & Trim(dtab2.Rows(0).Item(2).ToString) & " - " & Trim(dtab2.Rows(0).Item(3).ToString))
                 ListBox1.Items.Add("معین : " & Trim(dtab2.Rows(0).Item(4).ToString) & " - " & Trim(dtab2.Rows(0).Item(5).ToString))
@@ -69,6 +68,8 @@ Partial Public Class Form_DaramadTax
             dtab2 = objDbfunctions.FunQry(" select  name_hv from serch_hasab_vabaste where salmali=" & Trim(id_salmali) & " and code_g='" & CellText(26) & "'and code_k='" & CellText(27) & "'and code_m='" & CellText(28) & "'and code_t='" & CellText(29) & "' and code_t2='" & CellText(30) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_groh='" & CellText(37) & "'   and code_zirgroh='" & CellText(38) & "'   and (code_m1='" & CellText(39) & "' or (" & Val(Trim(DataGridView1.CurrentRow.Cells(39).Value.ToString)) & "='0' and  code_m1 is null))   and (code_m2='" & CellText(40) & "'   or (" & Val(Trim(DataGridView1.CurrentRow.Cells(40).Value.ToString)) & "='0' and  code_m2 is null))   and (code_m3='" & CellText(41) & "'  or (" & Val(Trim(DataGridView1.CurrentRow.Cells(41).Value.ToString)) & "='0' and  code_m3 is null)) ", ClsFunction.DataType.DataTable)
             If dtab2.Rows.Count > 0 Then
                 Me.TextBoxX1.Text = Trim(dtab2.Rows(0).Item("name_hv").ToString)
+            Else
+                Me.TextBoxX1.Text = ""
             End If
             ' These fields take the linked-account codes of the current row as integers, with
             ' blank cells becoming 0. A failure above leaves them at their previous values.
