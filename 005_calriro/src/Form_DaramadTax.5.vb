@@ -42,6 +42,7 @@ Partial Public Class Form_DaramadTax
 
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Function
@@ -70,6 +71,7 @@ Partial Public Class Form_DaramadTax
                 DataGridView1.CurrentRow.Cells(5).Value = Trim(DsView.Rows(0).Item(1).ToString)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 
