@@ -27,8 +27,8 @@ Partial Public Class Form_DaramadTax
             Dim bb As New calriro.Sanade_DarKhastKHaridTadad()
 
             ' The shared connection is opened only when it is Closed, and Fill then leaves it
-            ' open. If Open fails, the error is dropped. Each Fill below is also wrapped, so the
-            ' report may then be built from empty tables.
+            ' open. If Open fails, the error is dropped. Each Fill below is also wrapped, but a
+            ' failed DaramadTax1 fill is shown to the user and stops the report.
             Try
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then
                     Fensaro.set_data.con.Open()
@@ -46,9 +46,9 @@ Partial Public Class Form_DaramadTax
             SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp As New DataTable
             Try
-                ' Each Fill targets a table of the typed DataSetSoratRiz by name. The names
-                ' dehyari, DaramadTax1, DaramadTax2 and code_hasab must match that dataset, and a
-                ' fill error is silently skipped.
+                ' dehyari and code_hasab are tables of the typed DataSetSoratRiz; it has no
+                ' DaramadTax1 or DaramadTax2, so those are filled by name and added to it. A fill
+                ' error is silently skipped, except for DaramadTax1.
                 SqlAdapter.Fill(a.Tables("dehyari"))
             Catch ex As Exception
             End Try
@@ -64,8 +64,11 @@ Partial Public Class Form_DaramadTax
             SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp1 As New DataTable
             Try
-                SqlAdapter1.Fill(a.Tables("DaramadTax1"))
+                SqlAdapter1.Fill(a, "DaramadTax1")
             Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+                bb.Dispose()
+                Exit Sub
             End Try
 
             Try
@@ -97,7 +100,7 @@ Partial Public Class Form_DaramadTax
             SqlAdapter9.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp9 As New DataTable
             Try
-                SqlAdapter9.Fill(a.Tables("DaramadTax2"))
+                SqlAdapter9.Fill(a, "DaramadTax2")
             Catch ex As Exception
             End Try
 
@@ -153,7 +156,7 @@ Partial Public Class Form_DaramadTax
 
                 ' When noechap is 0, the report opens in the viewer, and ShowDialog blocks until
                 ' that form closes. Any other value prints without a preview. An exception in
-                ' either path is caught and dropped, so the user sees nothing.
+                ' either path is caught and its message is shown to the user.
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = bb
                     Form_gozaresh.ShowDialog()
@@ -164,6 +167,10 @@ Partial Public Class Form_DaramadTax
 
                 End If
             Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+            Finally
+                bb.Close()
+                bb.Dispose()
             End Try
         Else
             ' Only the value 1 reaches this layout. Every value other than 0 and 1 falls through
@@ -201,7 +208,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp1 As New DataTable
                 Try
-                    SqlAdapter1.Fill(a.Tables("DaramadTax1"))
+                    SqlAdapter1.Fill(a, "DaramadTax1")
                 Catch ex As Exception
                 End Try
 
@@ -233,7 +240,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapterq.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adpq As New DataTable
                 Try
-                    SqlAdapterq.Fill(a.Tables("DaramadTax2"))
+                    SqlAdapterq.Fill(a, "DaramadTax2")
                 Catch ex As Exception
                 End Try
 
@@ -342,7 +349,7 @@ Partial Public Class Form_DaramadTax
                             End If
                             If (rrr = 3) Then
                                 Dim dtd1 As New DataTable
-                                dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(9).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(10).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(11).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(12).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(13).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
+                                dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p4 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
@@ -387,6 +394,10 @@ Partial Public Class Form_DaramadTax
 
                     End If
                 Catch ex As Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
+                Finally
+                    bb.Close()
+                    bb.Dispose()
                 End Try
             Else
 
@@ -422,7 +433,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp1 As New DataTable
                 Try
-                    SqlAdapter1.Fill(a.Tables("DaramadTax1"))
+                    SqlAdapter1.Fill(a, "DaramadTax1")
                 Catch ex As Exception
                 End Try
 
@@ -454,7 +465,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapterq.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adpq As New DataTable
                 Try
-                    SqlAdapterq.Fill(a.Tables("DaramadTax2"))
+                    SqlAdapterq.Fill(a, "DaramadTax2")
                 Catch ex As Exception
                 End Try
 
@@ -548,7 +559,7 @@ Partial Public Class Form_DaramadTax
                             End If
                             If (rrr = 3) Then
                                 Dim dtd1 As New DataTable
-                                dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(9).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(10).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(11).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(12).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(13).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
+                                dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p4 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
@@ -584,6 +595,10 @@ Partial Public Class Form_DaramadTax
 
                     End If
                 Catch ex As Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
+                Finally
+                    bb.Close()
+                    bb.Dispose()
                 End Try
             End If
         End If
