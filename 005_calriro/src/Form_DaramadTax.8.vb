@@ -47,8 +47,8 @@ Partial Public Class Form_DaramadTax
             da_dehyari.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
             Dim Dth As New DataTable
             Try
-                ' Every Fill error is swallowed, so a failed query still prints the report, just
-                ' with that table empty.
+                ' A Fill error here or on the line items is swallowed, so a failed query still
+                ' prints the report, just with that table empty.
                 da_dehyari.Fill(ds.Tables("dehyari"))
             Catch ex As Exception
             End Try
@@ -65,9 +65,11 @@ Partial Public Class Form_DaramadTax
             da_daramadTax1.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
             Dim dtt1 As New DataTable
             Try
-                da_daramadTax1.Fill(ds.Tables("DaramadTax1"))
+                da_daramadTax1.Fill(ds, "DaramadTax1")
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                subrep.Dispose()
+                Exit Sub
             End Try
             Try
                 ' Commits a checkbox edit still pending in the grid, so a box ticked just before
@@ -103,7 +105,7 @@ Partial Public Class Form_DaramadTax
             da_daramad2.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
             Dim dtt2 As New DataTable
             Try
-                da_daramad2.Fill(ds.Tables("DaramadTax2"))
+                da_daramad2.Fill(ds, "DaramadTax2")
             Catch ex As Exception
 
             End Try
@@ -153,12 +155,14 @@ Partial Public Class Form_DaramadTax
                     Form_gozaresh.ShowDialog()
                 Else
                     ' One copy, not collated, pages 1 to 1000, so a longer report is cut off after
-                    ' page 1000. Print or viewer errors are swallowed and nothing is shown to the
-                    ' user.
+                    ' page 1000. Print or viewer errors are shown to the user in a message.
                     subrep.PrintToPrinter(1, 0, 1, 1000)
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
+            subrep.Close()
+            subrep.Dispose()
         End If
         If formatgabzanbar = 1 Then
             Dim subrep As New calriro.GabzResidAnbar2
@@ -189,7 +193,7 @@ Partial Public Class Form_DaramadTax
             da_daramadTax1.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
             Dim dttt1 As New DataTable
             Try
-                da_daramadTax1.Fill(ds.Tables("DaramadTax1"))
+                da_daramadTax1.Fill(ds, "DaramadTax1")
             Catch ex As Exception
 
             End Try
@@ -222,7 +226,7 @@ Partial Public Class Form_DaramadTax
             da_daramad2.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
             Dim dtt2 As New DataTable
             Try
-                da_daramad2.Fill(ds.Tables("DaramadTax2"))
+                da_daramad2.Fill(ds, "DaramadTax2")
             Catch ex As Exception
 
             End Try
@@ -263,7 +267,10 @@ Partial Public Class Form_DaramadTax
                     subrep.PrintToPrinter(1, 0, 1, 1000)
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
+            subrep.Close()
+            subrep.Dispose()
         End If
     End Sub
 
@@ -304,7 +311,7 @@ Partial Public Class Form_DaramadTax
         da_daramadTax1.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
         Dim dttt1 As New DataTable
         Try
-            da_daramadTax1.Fill(ds.Tables("DaramadTax1"))
+            da_daramadTax1.Fill(ds, "DaramadTax1")
         Catch ex As Exception
 
         End Try
@@ -336,9 +343,11 @@ Partial Public Class Form_DaramadTax
         da_daramad2.SelectCommand.Parameters.AddWithValue("@code_dy", set_data.code_dy)
         Dim dtt2 As New DataTable
         Try
-            da_daramad2.Fill(ds.Tables("DaramadTax2"))
+            da_daramad2.Fill(ds, "DaramadTax2")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            subrep.Dispose()
+            Exit Sub
         End Try
 
         ' Only the exit voucher loads code_hasab. It is filtered by fiscal year and village but
@@ -391,7 +400,10 @@ Partial Public Class Form_DaramadTax
                 subrep.PrintToPrinter(1, 0, 1, 1000)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        subrep.Close()
+        subrep.Dispose()
 
     End Sub
 
