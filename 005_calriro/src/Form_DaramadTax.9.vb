@@ -27,7 +27,11 @@ Partial Public Class Form_DaramadTax
         Dim dt As New DataTable
         Try
             da.Fill(ds.Tables("dehyari"))
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            report.Close()
+            report.Dispose()
+            Exit Sub
 
         End Try
 
@@ -45,7 +49,7 @@ Partial Public Class Form_DaramadTax
         Dim dt1 As DataTable = New DataTable
 
         Try
-            da1.Fill(ds.Tables("DaramadTax1"))
+            da1.Fill(ds, "DaramadTax1")
         Catch
 
         End Try
@@ -80,8 +84,12 @@ Partial Public Class Form_DaramadTax
         da2.SelectCommand.Parameters.AddWithValue("@code_dy", "" & set_data.code_dy)
         Dim dt2 As New DataTable
         Try
-            da2.Fill(ds.Tables("DaramadTax2"))
-        Catch
+            da2.Fill(ds, "DaramadTax2")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            report.Close()
+            report.Dispose()
+            Exit Sub
 
         End Try
 
@@ -121,7 +129,10 @@ Partial Public Class Form_DaramadTax
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            report.Close()
+            report.Dispose()
         End Try
 
     End Sub
