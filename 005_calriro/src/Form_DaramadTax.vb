@@ -133,7 +133,9 @@ Partial Public Class Form_DaramadTax
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                InsertAval = False
+                Exit Function
             End Try
 
             Dim cmds As New SqlCommand()
@@ -183,7 +185,9 @@ Partial Public Class Form_DaramadTax
             Try
                 cmds.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                InsertAval = False
+                Exit Function
             End Try
 
 
@@ -299,10 +303,9 @@ Partial Public Class Form_DaramadTax
                 ' Thousands separators are removed before Val, e.g. "1,250,000" becomes 1250000.
                 cmd.Parameters.AddWithValue("@SumMAb", Val(Replace(TextboxX_chekad4.Text, ",", "")))
                 cmd.Parameters.AddWithValue("@id_moshtari", Val(Me.TextBoxX3.Text.Trim()))
-                ' Both combos need a selection; a missing one throws inside the Try, which ends
-                ' sabt1 before the update runs.
-                cmd.Parameters.AddWithValue("@noe_kala", Me.ComboBox19.SelectedItem.ToString())
-                cmd.Parameters.AddWithValue("@noe_moamele", Me.ComboBox1.SelectedItem.ToString())
+                ' The combos' text, as insert stores it; an unselected combo gives "".
+                cmd.Parameters.AddWithValue("@noe_kala", Me.ComboBox19.Text.Trim())
+                cmd.Parameters.AddWithValue("@noe_moamele", Me.ComboBox1.Text.Trim())
                 cmd.Parameters.AddWithValue("@nam_moshtari", Me.TextBoxX4.Text.Trim())
                 cmd.Parameters.AddWithValue("@RavwshTasviya", Me.ComboBox2.SelectedIndex)
                 cmd.Parameters.AddWithValue("@ShGarardad", Me.ShGarardad.Text.Trim())
@@ -311,7 +314,7 @@ Partial Public Class Form_DaramadTax
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -329,22 +332,11 @@ Partial Public Class Form_DaramadTax
         End If
         If e.KeyCode = Keys.Enter Then
 
-            ' An empty grid means nothing is loaded, so DaramadTax2 lines in this scope with no
-            ' DaramadTax1 header of the same code_s are deleted first and cannot collide with the
-            ' new document's lines.
-            If DataGridView1.Rows.Count < 1 Then
-                Dim t2 = objDbfunctions
-                t2.FunQry(" delete  from  DaramadTax2  where   salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  code_s not in (select code_s from  DaramadTax1 where  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and DaramadTax2.code_s=DaramadTax1.code_s ) ", ClsFunction.DataType.DataTable)
-            End If
-            Dim t1 = objDbfunctions
-            ' N'' keeps the Persian text Unicode, and doubled quotes keep it inside the literal.
-            t1.FunQry(" update DaramadTax1 set sharh=N'" & Replace(Trim(Me.TextBox3.Text), "'", "''") & "'  where code_s='" & Replace(Me.TextBox1.Text, "'", "''") & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
-
             Dim t3 As New DataTable
 
             Dim t8 = objDbfunctions
             ' This check also counts noe='2', so it is stricter than the noe='1' check inside
-            ' insert; the cleanup and description update above it already ran when this blocks.
+            ' insert; the cleanup and description update below it do not run when this blocks.
             t3 = CType(t8.FunQry("select  * from  sanad where  (noe='1' or noe='2')  AND salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
 
             If t3.Rows.Count > 0 Then
@@ -361,10 +353,21 @@ Partial Public Class Form_DaramadTax
 
             End If
 
+            ' An empty grid means nothing is loaded, so DaramadTax2 lines in this scope with no
+            ' DaramadTax1 header of the same code_s are deleted first and cannot collide with the
+            ' new document's lines.
+            If DataGridView1.Rows.Count < 1 Then
+                Dim t2 = objDbfunctions
+                t2.FunQry(" delete  from  DaramadTax2  where   salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  code_s not in (select code_s from  DaramadTax1 where  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and DaramadTax2.code_s=DaramadTax1.code_s ) ", ClsFunction.DataType.DataTable)
+            End If
+
 
             ' id holds the number this form created; any other number in TextBox1 gets the message
             ' that another user has the sheet open, and nothing is saved.
             If Val(TextBox1.Text) = id Then
+                Dim t1 = objDbfunctions
+                ' N'' keeps the Persian text Unicode, and doubled quotes keep it inside the literal.
+                t1.FunQry(" update DaramadTax1 set sharh=N'" & Replace(Trim(Me.TextBox3.Text), "'", "''") & "'  where code_s='" & Replace(Me.TextBox1.Text, "'", "''") & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                 ' An invalid date keeps focus on the date box and saves nothing.
                 If chek_date(Trim(TextBox2.Text)) = False Then
                     TextBox2.Focus()
