@@ -128,8 +128,7 @@ Partial Public Class Form_Entekhabe_Hesab
                 markaz_hazine()
             End If
             ' s2 is set in one block and the loads run in the next. If several of these screens
-            ' are visible, the last matching check decides the column in s2, and every matching
-            ' load then runs with that s2.
+            ' are visible, each load sets its own column in s2 again before it runs.
             If Trim(TextBox2.Text) = "" Then
                 s2 = ""
             Else
@@ -147,15 +146,19 @@ Partial Public Class Form_Entekhabe_Hesab
                 End If
             End If
             If Form_Daftare_Kol11.Visible And Form_Daftare_Kol11.noe > 0 Then
+                If Trim(TextBox2.Text) <> "" Then s2 = " and " & ClsFunction.toPersianSQL("name_k like N'%" & EscapedSearchText() & "%' ")
                 db_kol_show()
             End If
             If Form_Daftare_Moen.Visible And Form_Daftare_Moen.noe > 0 Then
+                If Trim(TextBox2.Text) <> "" Then s2 = " and " & ClsFunction.toPersianSQL("name_m like N'%" & EscapedSearchText() & "%' ")
                 db_moein_show()
             End If
             If Form_Daftare_Tafsili.Visible And Form_Daftare_Tafsili.noe > 0 Then
+                If Trim(TextBox2.Text) <> "" Then s2 = " and " & ClsFunction.toPersianSQL("name_t like N'%" & EscapedSearchText() & "%' ")
                 db_tafsili_show()
             End If
             If Form_Daftare_Vabaste1.Visible And Form_Daftare_Vabaste1.noe > 0 Then
+                If Trim(TextBox2.Text) <> "" Then s2 = " and " & ClsFunction.toPersianSQL("name_m like N'%" & EscapedSearchText() & "%' ")
                 markaz_hazine()
             End If
 
