@@ -355,7 +355,6 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_search_sanad.TextBox2.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
 
                 Form_search_sanad.TextBox1.Clear()
-                Form_search_sanad.TextBox5.Clear()
                 Form_search_sanad.TextBoxX1.Clear()
             End If
             If Form_search_sanad.noe = 5 And Form_search_sanad.Visible = True Then
@@ -478,12 +477,12 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_yafte_sanad_kol.code_t22 = 0
                 Form_search_sanad_kol.TextBox15.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
 
-                Form_search_sanad.TextBox6.Clear()
-                Form_search_sanad.TextBox14.Clear()
-                Form_search_sanad.TextBox5.Clear()
-                Form_search_sanad.TextBox13.Clear()
-                Form_search_sanad.TextBoxX1.Clear()
-                Form_search_sanad.TextBoxX2.Clear()
+                Form_search_sanad_kol.TextBox6.Clear()
+                Form_search_sanad_kol.TextBox14.Clear()
+                Form_search_sanad_kol.TextBox5.Clear()
+                Form_search_sanad_kol.TextBox13.Clear()
+                Form_search_sanad_kol.TextBoxX1.Clear()
+                Form_search_sanad_kol.TextBoxX2.Clear()
 
             End If
             ' noe 4 to 6 change only the second end (TextBox13 to 16), and noe 2 and 3 only the
@@ -947,6 +946,7 @@ Partial Public Class Form_Entekhabe_Hesab
             End If
 
             If noe_frm = "Form_taraz_j_g_v1" And Form_Taraze_Jame.Visible Then
+                Form_Taraze_Jame.code_h_as = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                 Form_Taraze_Jame.name_h_as = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.n59.Text = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.t59.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
@@ -962,6 +962,7 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_Taraze_Jame.zv2 = 0
             End If
             If noe_frm = "Form_taraz_j_g_v2" And Form_Taraze_Jame.Visible Then
+                Form_Taraze_Jame.code_h_ta = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                 Form_Taraze_Jame.name_h_ta = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.n10.Text = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.t510.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
@@ -973,6 +974,7 @@ Partial Public Class Form_Entekhabe_Hesab
             End If
 
             If noe_frm = "Form_taraz_j_z_v1" And Form_Taraze_Jame.Visible Then
+                Form_Taraze_Jame.code_h_as = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                 Form_Taraze_Jame.name_h_as = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.n11.Text = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.t11.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
@@ -982,6 +984,7 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_Taraze_Jame.zv2 = 0
             End If
             If noe_frm = "Form_taraz_j_z_v2" And Form_Taraze_Jame.Visible Then
+                Form_Taraze_Jame.code_h_ta = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                 Form_Taraze_Jame.name_h_ta = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.n12.Text = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
                 Form_Taraze_Jame.t12.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
@@ -1059,8 +1062,8 @@ Partial Public Class Form_Entekhabe_Hesab
                     Form_Taraze_Tafzili.TextBox12.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                     Form_Taraze_Tafzili.t2 = 0
                     Form_Taraze_Tafzili.TextBox14.Text = ""
-                    Form_Taraze_Tafzili.TextBoxX1.Text = ""
-                    Form_Taraze_Tafzili.t12 = 0
+                    Form_Taraze_Tafzili.TextBoxX4.Text = ""
+                    Form_Taraze_Tafzili.t22 = 0
                     Form_Taraze_Tafzili.TextBoxX3.Text = ""
 
                 End If
