@@ -144,9 +144,10 @@ Partial Public Class Form_Entekhabe_Hesab_koli
             End If
 
         Catch ex As Exception
-            ' Any exception from a loader unbinds the grid, so the user sees an empty list and no
+            ' Any exception from a loader unbinds the grid, so the user sees an empty list and the
             ' error message.
             DataGridView1.DataSource = Nothing
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
