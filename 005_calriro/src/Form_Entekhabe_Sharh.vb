@@ -96,6 +96,7 @@ Public Class Form_Entekhabe_Sharh
                 Me.Close()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
