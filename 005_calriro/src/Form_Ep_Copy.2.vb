@@ -147,7 +147,7 @@ Partial Public Class Form_Ep_Copy
         noe_taviz_copy = "A"
         ' Val reads an empty box as 0 and "12ab" as 12, so "filled" means a leading number above
         ' zero. Every condition here needs t1 > 0 and t2 = 0.
-        If Val(t1.Text) > 0 And Val(t2.Text) = 0 And Val(t8.Text) > 0 And Val(t9.Text) = 0 Then
+        If Val(t1.Text) > 0 And Val(t2.Text) = 0 And Val(t8.Text) > 0 And Val(t9.Text) = 0 And r5.Checked = True Then
             Pmsgbox.ShowMessage(1, "شرایط کپی موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus() : Exit Function
         End If
