@@ -11,7 +11,7 @@ Partial Public Class Form_Ep_Copy
         Dim amali_kpi As Boolean = False
         ' Set before any check, so the type stays "F" even when the combination is rejected.
         noe_taviz_copy = "F"
-        If Val(t6.Text) > 0 And Val(t7.Text) = 0 And Val(t8.Text) > 0 And Val(t9.Text) = 0 Then
+        If Val(t6.Text) > 0 And Val(t7.Text) = 0 And Val(t8.Text) > 0 And Val(t9.Text) = 0 And r5.Checked = True Then
             Pmsgbox.ShowMessage(1, "شرایط کپی موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
             ' Exit Function leaves the Boolean result at its default, False.
