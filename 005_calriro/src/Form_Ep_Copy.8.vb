@@ -92,7 +92,7 @@ Partial Public Class Form_Ep_Copy
         t1_1 = Val(t4.Text)
         t2_1 = Val(t5.Text)
         v1_1 = Val(t6.Text)
-        v1_2 = Val(t7.Text)
+        v2_1 = Val(t7.Text)
         g2 = Val(t8.Text)
         k2 = Val(t9.Text)
         m2 = Val(t10.Text)
