@@ -70,6 +70,7 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
             Pmsgbox.ShowMessage(1, "تعویض کد در این حالت امکان پذیر  نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
         Else
+            number_halat = ""
             ' The mode blocks below are not exclusive. If more than one matches, the last
             ' assignment to number_halat stands.
             If r2.Checked = True And Trim(n2.Text) <> "" And Val(t3.Text) = 0 Then
@@ -154,8 +155,14 @@ Partial Public Class Form_Ep_Taviz_Cod_V2
                     number_halat = "6"
                 End If
             End If
-            ' Reached only when no ElseIf check failed and no query check exited early.
-            f = True
+            ' Reached only when no ElseIf check failed and no query check exited early. A mode
+            ' must also have been set by one of the blocks above.
+            If number_halat = "" Then
+                Pmsgbox.ShowMessage(1, "تعویض کد در این حالت امکان پذیر  نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                t1.Focus()
+            Else
+                f = True
+            End If
         End If
         Return f
     End Function
