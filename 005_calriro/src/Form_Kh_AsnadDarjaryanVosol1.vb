@@ -174,6 +174,8 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
                                 TextBoxX1.Text = max_code() - 1
                             End If
                         Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                            Exit Sub
                         End Try
                     End With
                 End If
