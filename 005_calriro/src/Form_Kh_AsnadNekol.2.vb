@@ -127,7 +127,7 @@ Partial Public Class Form_Kh_AsnadNekol
         ' This builds the whole-year range; for example, salmali 1402 gives 1402/01/01 to
         ' 1402/12/29.
         tt1.Text = set_data.salmali & "/01/01"
-        tt2.Text = set_data.salmali & "/12/29"
+        tt2.Text = set_data.salmali & "/12/" & New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(set_data.salmali)), 12).ToString
         CheckBox2.Enabled = True
         CheckBox2.Checked = False
     End Sub
@@ -230,7 +230,7 @@ Partial Public Class Form_Kh_AsnadNekol
                 If DataGridView1.RowCount > 0 Then
                     For i = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.GetRow(i).Cells(0).Value = True Then
-                            sum = sum + Val(DataGridView1.GetRow(i).Cells(3).Value.ToString)
+                            sum = sum + Val(DataGridView1.GetRow(i).Cells(4).Value.ToString)
                             c = c + 1
                         End If
                     Next
@@ -309,7 +309,8 @@ Partial Public Class Form_Kh_AsnadNekol
 
                         End If
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
+                        Exit Sub
                     End Try
 
                 End If
