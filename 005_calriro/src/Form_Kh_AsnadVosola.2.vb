@@ -112,9 +112,8 @@ Partial Public Class Form_Kh_AsnadVosola
                 If DataGridView1.RowCount > 0 Then
                     For i As Integer = 0 To DataGridView1.RowCount - 1
                         If DataGridView1.GetRow(i).Cells(0).Value = True Then
-                            ' The unchecked path sums column 3, while the checked path below sums
-                            ' column 4.
-                            kol += Val(DataGridView1.GetRow(i).Cells(3).Value.ToString)
+                            ' Both paths sum column 4.
+                            kol += Val(DataGridView1.GetRow(i).Cells(4).Value.ToString)
                             tedad += 1
                         End If
                     Next
@@ -179,7 +178,7 @@ Partial Public Class Form_Kh_AsnadVosola
 
                     Try
 
-                        ' A failed insert is ignored, and the link step below still runs.
+                        ' A failed insert is shown, and the link step below does not run.
                         ex.ExecuteNonQuery()
                         If Trim(TextBoxX1.Text) = "" Then
                             ' max_code now counts the row just inserted, so subtracting one gives
@@ -188,12 +187,12 @@ Partial Public Class Form_Kh_AsnadVosola
                             TextBoxX1.Text = max_code() - 1
                         End If
                     Catch exx As Exception
-
+                        Pmsgbox.ShowMessage(1, exx.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
 
-                ' Links the cheque to the number in the box. If the insert failed while the box
-                ' was empty, Val gives 0 and the cheque stays unlinked.
+                ' Links the cheque to the number in the box.
                 objDbfunctions.FunQry("update  daryaft2 set  IdVo='" & Val(TextBoxX1.Text) & "'  where Id='" & Val(DataGridView1.CurrentRow.Cells(35).Value.ToString) & "'  ", ClsFunction.DataType.DataTable)
                 Dim kolb, tedadb As Double
                 kolb = 0 : tedadb = 0
@@ -281,7 +280,7 @@ Partial Public Class Form_Kh_AsnadVosola
         End If
         Try
             ' Jumps to the highest voucher number. Any error clears the box.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=2 and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=2 and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
 
             DgShowKoli()
 
@@ -303,7 +302,7 @@ Partial Public Class Form_Kh_AsnadVosola
         End If
         Try
             ' Moves to the smallest number above the current one. Any error clears the box.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=2 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=2 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
 
         Catch ex As Exception
@@ -324,7 +323,7 @@ Partial Public Class Form_Kh_AsnadVosola
         End If
         Try
             ' Moves to the largest number below the current one. Any error clears the box.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=2 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=2 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
 
         Catch ex As Exception
