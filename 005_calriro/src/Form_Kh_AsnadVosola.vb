@@ -320,11 +320,11 @@ Partial Public Class Form_Kh_AsnadVosola
         ListBox3.Text = ""
         ListBox4.Text = ""
 
-        ' The default range runs from 01/01 to 12/29 of the fiscal year in salmali. For example,
+        ' The default range runs from 01/01 to the last day of month 12 of the fiscal year in salmali. For example,
         ' salmali 1400 gives "1400/01/01" to "1400/12/29". It must keep the text layout that the
         ' queries compare against.
         tt1.Text = salmali & "/01/01"
-        tt2.Text = salmali & "/12/29"
+        tt2.Text = salmali & "/12/" & New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(salmali), 12).ToString("00")
         TextBoxX2.Focus()
         CheckBox2.Enabled = True
         CheckBox2.Checked = False
