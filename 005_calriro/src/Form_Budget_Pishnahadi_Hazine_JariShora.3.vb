@@ -98,10 +98,10 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_JariShora
                         DataGridView1.Rows(i).Cells(3).Value = Math.Round(Val(dt.Rows(0)(0).ToString) / 1000)
                     End If
                 End If
-                ' An empty approved amount is taken from last year's revenue budget, scaled the
+                ' An empty approved amount is taken from last year's revised running-cost budget, scaled the
                 ' same way. When several rows match, only the first is used.
                 If Val(DataGridView1.Rows(i).Cells(5).Value.ToString) = 0 Then
-                    dt = objDbfunctions.FunQry("select mab_boje_motamem from budje_pishnahadi_daramad where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & code_sal_gabl & " and code_g=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "  and code_t2=" & Val(DataGridView1.Rows(i).Cells(12).Value.ToString) & " ", ClsFunction.DataType.DataTable)
+                    dt = objDbfunctions.FunQry("select mab_motamem from budje_pishnahadi_hazinejari where  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & code_sal_gabl & " and code_g=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "  and code_t2=" & Val(DataGridView1.Rows(i).Cells(12).Value.ToString) & " ", ClsFunction.DataType.DataTable)
                     If dt.Rows.Count > 0 Then
                         DataGridView1.Rows(i).Cells(5).Value = Math.Round(Val(dt.Rows(0)(0).ToString) / 1000)
                     End If
