@@ -197,10 +197,6 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                         Dim cmd As New SqlClient.SqlCommand
                         cmd.Connection = ClsFunction.setcon
 
-                        ' This test reads grid row i, not sheet row i. A placeholder row is
-                        ' inserted only when cell 10 of that grid row is above zero, so the grid
-                        ' must list rows in the same order as the sheet.
-                        If Val(DataGridView1.Rows(i).Cells(10).Value.ToString.Replace(",", "").Replace("،", "")) > 0 Then
                             ' The update further down only changes existing rows. An account with
                             ' no budje_pishnahadi_daramad row gets amounts only if this
                             ' zero-filled row is inserted first.
@@ -233,10 +229,9 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
                                 Try
                                     cmd.ExecuteNonQuery()
                                 Catch ex As Exception
+                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                 End Try
                             End If
-
-                        End If
 
 
                     Catch ex As Exception
