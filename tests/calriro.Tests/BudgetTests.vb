@@ -146,4 +146,33 @@ Public Class BudgetTests
         End Using
         IO.Directory.Delete(dir, True)
     End Sub
+
+    ' A company that keeps its development budget in the new format (samat.formatjadisabtbodjeOmrani)
+    ' gets Form_Budget_Omrani from "برآورد هزینه های عمرانی"; a digit typed in its date box leaves the
+    ' focus in the box, and Enter hands it to the grid.
+    <Fact>
+    Public Sub DevelopmentBudgetDateBoxKeepsTheFocusWhileTyping()
+        Using w = AccountingWindow.Open()
+            ClearBudget(set_data.id_salmali)
+            If Query("select * from samat where code_dy='0'").Rows.Count = 0 Then Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+            Exec("update samat set formatjadisabtbodjeOmrani=1 where code_dy='0'")
+            Try
+                Dim typed As String = "", entered As String = "", name As String = ""
+                Dim seen = ClickThrough(w.Item("OmraniPishnahadi"),
+                    Sub(f)
+                        name = f.Name
+                        Dim box = Ctl(Of Control)(f, "TextBoxX20")
+                        f.ActiveControl = box
+                        Key(box, Keys.D1)
+                        typed = f.ActiveControl.Name
+                        Key(box, Keys.Enter)
+                        entered = f.ActiveControl.Name
+                    End Sub)
+                Assert.True("Form_Budget_Omrani" = name, name & " / " & String.Join(" / ", seen))
+                Assert.Equal({"TextBoxX20", "DataGridView1"}, {typed, entered})
+            Finally
+                Exec("update samat set formatjadisabtbodjeOmrani=0 where code_dy='0'")
+            End Try
+        End Using
+    End Sub
 End Class
