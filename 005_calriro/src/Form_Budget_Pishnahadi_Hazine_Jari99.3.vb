@@ -52,7 +52,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
                 If dts.Rows.Count > 0 Then
                     For i = 0 To dts.Rows.Count - 1
                         If dts.Rows(i)(0).ToString.Trim = "20405" Then
-                            dt = objDbfunctions.FunQry("select sum(mab_bas)-sum(mab_bad) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='2' and  code_t='2' and  code_t2='5' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                            dt = objDbfunctions.FunQry("select sum(mab_bad)-sum(mab_bas) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='2' and  code_t='2' and  code_t2='5' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                             If dt.Rows.Count > 0 And Val(dts.Rows(i)("mab_g_salmagabl").ToString) = 0 Then
                                 dts.Rows(i)("mab_g_salmagabl") = Val(dt.Rows(0)(0).ToString)
 
@@ -65,7 +65,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
                         End If
 
                         If dts.Rows(i)(0).ToString.Trim = "20601" Then
-                            dt = objDbfunctions.FunQry("select sum(mab_bas)-sum(mab_bad) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='2' and  code_t='4' and  code_t2='99' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                            dt = objDbfunctions.FunQry("select sum(mab_bad)-sum(mab_bas) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='2' and  code_t='4' and  code_t2='99' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                             If dt.Rows.Count > 0 And Val(dts.Rows(i)("mab_g_salmagabl").ToString) = 0 Then
                                 dts.Rows(i)("mab_g_salmagabl") = Val(dt.Rows(0)(0).ToString)
 
@@ -77,7 +77,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
                             End If
                         End If
                         If dts.Rows(i)(0).ToString.Trim = "31202" Then
-                            dt = objDbfunctions.FunQry("select sum(mab_bas)-sum(mab_bad) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='3' and  code_t='3' and  code_t2='3' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                            dt = objDbfunctions.FunQry("select sum(mab_bad)-sum(mab_bas) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='3' and  code_t='3' and  code_t2='3' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                             If dt.Rows.Count > 0 And Val(dts.Rows(i)("mab_g_salmagabl").ToString) = 0 Then
                                 dts.Rows(i)("mab_g_salmagabl") = Val(dt.Rows(0)(0).ToString)
 
@@ -89,7 +89,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
                             End If
                         End If
                         If dts.Rows(i)(0).ToString.Trim = "41704" Then
-                            dt = objDbfunctions.FunQry("select sum(mab_bas)-sum(mab_bad) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='4' and  code_t='1' and  code_t2='2' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                            dt = objDbfunctions.FunQry("select sum(mab_bad)-sum(mab_bas) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='4' and  code_t='1' and  code_t2='2' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                             If dt.Rows.Count > 0 And Val(dts.Rows(i)("mab_g_salmagabl").ToString) = 0 Then
                                 dts.Rows(i)("mab_g_salmagabl") = Val(dt.Rows(0)(0).ToString)
 
@@ -101,7 +101,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
                             End If
                         End If
                         If dts.Rows(i)(0).ToString.Trim = "41901" Then
-                            dt = objDbfunctions.FunQry("select sum(mab_bas)-sum(mab_bad) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='4' and  code_t='4' and  code_t2='2' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
+                            dt = objDbfunctions.FunQry("select sum(mab_bad)-sum(mab_bas) from sanad  where  noe<>'1' and noe<>'2' and    code_g='7' and  code_k='1' and  code_m='4' and  code_t='4' and  code_t2='2' and   salmali='" & code_sal_magabl & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                             If dt.Rows.Count > 0 And Val(dts.Rows(i)("mab_g_salmagabl").ToString) = 0 Then
                                 dts.Rows(i)("mab_g_salmagabl") = Val(dt.Rows(0)(0).ToString)
 
