@@ -47,11 +47,11 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
-            ' A missing PDF or viewer raises an exception that is swallowed, so the click then
-            ' does nothing.
+            ' A missing PDF or viewer raises an exception whose message is shown.
             Process.Start(buffer & "\یادداشت بودجه.pdf")
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
