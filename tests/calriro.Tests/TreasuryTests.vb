@@ -1025,4 +1025,47 @@ Public Class TreasuryTests
         TypeIn(filter, "t4", last)
         Press(filter, "ToolStripButton1")
     End Sub
+
+    ' The cheque register ("دفتر چک"): a filled-in cheque of a bank account and book picked with F1
+    ' is printed (چاپ چک) with its layout, the payee and the amount in words each placed and saved;
+    ' another bank account's layout, saved before, stays as it was.
+    <Fact>
+    Public Sub ChequeLayoutIsSavedForItsOwnAccountOnly()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Dim org As String = " and code_a='0' and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'"
+            Exec("delete from dasta_chek where salmali=@y" & org & "; delete from moror_dasta_chek where salmali=@y" & org & "; delete from moshakhasat_chek where salmali=@y" & org, args:={"@y", y})
+            Account(y, "بانک ملی جاری", 1, 11, 2, 1)
+            Account(y, "بانک ملت جاری", 1, 12, 2, 1)
+            ' The other account's layout (its payee and amount-in-words positions), saved before.
+            Exec("insert into moshakhasat_chek (salmali,code_1,code_2,nomode,v_ch,h_ch,v_mab_a,h_mab_a,v_mab_h,h_mab_h,v_date_a,h_date_a,v_date_h,h_date_h,v_vagh,h_vagh,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,'103','112002001',N'هیچکدام','0',0,'0','0','9','1','0','0','0','0','4','7',1,12,2,1,0,'0','0','0','0','0')", args:={"@y", y})
+            Exec("insert into dasta_chek(salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,tadad,code_t2,code_a,code_sh,code_b,code_da,code_dy) values(@y,1,11,2,1,'111002001',N'بانک ملی جاری',7,N'دسته هفتم',1,0,'0','0','0','0','0')", args:={"@y", y})
+            Exec("insert into moror_dasta_chek(salmali,code_hb,name_hb,code_gb,code_kb,code_mb,code_tb,code_t2b,code_d,name_d,sh_chek,r,vazeat,code_a,code_sh,code_b,code_da,code_dy) values(@y,'111002001',N'بانک ملی جاری',1,11,2,1,0,7,N'دسته هفتم','100201',1,'0','0','0','0','0','0')", args:={"@y", y})
+            Dim seen = ClickThrough(w.Item("ButtonItem47"),
+                Sub(f)
+                    ' The cheque's amount, date and purpose as the register keeps them (its columns,
+                    ' which the window adds when it opens).
+                    Exec("update moror_dasta_chek set mablagd=2500000,date_chd=@d,babatd=N'قرارداد نگهداری' where salmali=@y and sh_chek='100201'" & org, args:={"@y", y, "@d", ThisShamsiYear & "/01/15"})
+                    Key(Ctl(Of Control)(f, "TextBox1"), Keys.F1)
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.F1)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Bound(r, "sh_chek") = "100201").Cells(2)
+                    Press(f, "ToolStripButton1")
+                End Sub,
+                Sub(p) Picking(p, "111002001"),
+                Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code_dasta") = "7"),
+                Sub(c)
+                    ' The payee's place (در وجه), saved; then the amount in words' (مبلغ حروفی), saved.
+                    For Each placed In {({5, "3", "2"}), ({4, "5", "6"})}
+                        Ctl(Of ComboBox)(c, "ComboBox1").SelectedIndex = CInt(placed(0))
+                        TypeIn(c, "MaskedTextBox6", CStr(placed(1)))
+                        TypeIn(c, "MaskedTextBox5", CStr(placed(2)))
+                        Press(c, "SaveToolStripButton")
+                    Next
+                End Sub)
+            Dim layouts = Query("select code_k,v_vagh,h_vagh,v_mab_h,h_mab_h from moshakhasat_chek where salmali=@y" & org & " order by code_k", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray.Select(Function(v) v.ToString().Trim()))).ToArray()
+            Exec("delete from dasta_chek where salmali=@y" & org & "; delete from moror_dasta_chek where salmali=@y" & org & "; delete from moshakhasat_chek where salmali=@y" & org, args:={"@y", y})
+            Assert.True({"11:3:2:5:6", "12:4:7:9:1"}.SequenceEqual(layouts), String.Join(",", layouts) & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
 End Class
