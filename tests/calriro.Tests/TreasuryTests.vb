@@ -1028,7 +1028,8 @@ Public Class TreasuryTests
 
     ' The cheque register ("دفتر چک"): a filled-in cheque of a bank account and book picked with F1
     ' is printed (چاپ چک) with its layout, the payee and the amount in words each placed and saved;
-    ' another bank account's layout, saved before, stays as it was.
+    ' another bank account's layout, saved before, stays as it was, and the print window's preview
+    ' spells the amount.
     <Fact>
     Public Sub ChequeLayoutIsSavedForItsOwnAccountOnly()
         Using w = AccountingWindow.Open()
@@ -1041,11 +1042,12 @@ Public Class TreasuryTests
             Exec("insert into moshakhasat_chek (salmali,code_1,code_2,nomode,v_ch,h_ch,v_mab_a,h_mab_a,v_mab_h,h_mab_h,v_date_a,h_date_a,v_date_h,h_date_h,v_vagh,h_vagh,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values (@y,'103','112002001',N'هیچکدام','0',0,'0','0','9','1','0','0','0','0','4','7',1,12,2,1,0,'0','0','0','0','0')", args:={"@y", y})
             Exec("insert into dasta_chek(salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,tadad,code_t2,code_a,code_sh,code_b,code_da,code_dy) values(@y,1,11,2,1,'111002001',N'بانک ملی جاری',7,N'دسته هفتم',1,0,'0','0','0','0','0')", args:={"@y", y})
             Exec("insert into moror_dasta_chek(salmali,code_hb,name_hb,code_gb,code_kb,code_mb,code_tb,code_t2b,code_d,name_d,sh_chek,r,vazeat,code_a,code_sh,code_b,code_da,code_dy) values(@y,'111002001',N'بانک ملی جاری',1,11,2,1,0,7,N'دسته هفتم','100201',1,'0','0','0','0','0','0')", args:={"@y", y})
+            Dim words As String = Nothing
             Dim seen = ClickThrough(w.Item("ButtonItem47"),
                 Sub(f)
                     ' The cheque's amount, date and purpose as the register keeps them (its columns,
                     ' which the window adds when it opens).
-                    Exec("update moror_dasta_chek set mablagd=2500000,date_chd=@d,babatd=N'قرارداد نگهداری' where salmali=@y and sh_chek='100201'" & org, args:={"@y", y, "@d", ThisShamsiYear & "/01/15"})
+                    Exec("update moror_dasta_chek set mablagd=1250000000300,date_chd=@d,babatd=N'قرارداد نگهداری' where salmali=@y and sh_chek='100201'" & org, args:={"@y", y, "@d", ThisShamsiYear & "/01/15"})
                     Key(Ctl(Of Control)(f, "TextBox1"), Keys.F1)
                     Key(Ctl(Of Control)(f, "TextBox3"), Keys.F1)
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
@@ -1055,6 +1057,9 @@ Public Class TreasuryTests
                 Sub(p) Picking(p, "111002001"),
                 Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code_dasta") = "7"),
                 Sub(c)
+                    ' The window's preview of the cheque: its amount in words.
+                    Dim viewer = CType(Member(c, "CrystalReportViewer1"), Control)
+                    words = viewer.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(0).Text = "mab_h").Select(Function(i) i.SubItems(1).Text).FirstOrDefault()
                     ' The payee's place (در وجه), saved; then the amount in words' (مبلغ حروفی), saved.
                     For Each placed In {({5, "3", "2"}), ({4, "5", "6"})}
                         Ctl(Of ComboBox)(c, "ComboBox1").SelectedIndex = CInt(placed(0))
@@ -1066,6 +1071,8 @@ Public Class TreasuryTests
             Dim layouts = Query("select code_k,v_vagh,h_vagh,v_mab_h,h_mab_h from moshakhasat_chek where salmali=@y" & org & " order by code_k", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray.Select(Function(v) v.ToString().Trim()))).ToArray()
             Exec("delete from dasta_chek where salmali=@y" & org & "; delete from moror_dasta_chek where salmali=@y" & org & "; delete from moshakhasat_chek where salmali=@y" & org, args:={"@y", y})
             Assert.True({"11:3:2:5:6", "12:4:7:9:1"}.SequenceEqual(layouts), String.Join(",", layouts) & " / " & String.Join(" / ", seen))
+            ' 1,250,000,000,300 rials, a cheque of over a trillion.
+            Assert.Equal("###يك تريليون و دويست و پنجاه ميليارد و سيصد ریال", words)
         End Using
     End Sub
 End Class
