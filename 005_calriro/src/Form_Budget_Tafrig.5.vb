@@ -144,11 +144,12 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.ShowDialog()
             Else
                 ' Answering No ends the whole method, not just this print.
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 ' This prints one copy, collated, pages 1 to 1000; pages past 1000 are not
                 ' printed.
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
         End If
         If c11.SelectedIndex = 1 And c21.SelectedIndex = 0 Then
             Dim rep As New bodje_p_m_9n
@@ -178,9 +179,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
         End If
         If c11.SelectedIndex = 2 And c21.SelectedIndex = 0 Then
             Dim rep As New bodje_p_ms_9n
@@ -208,9 +210,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
         End If
         If c11.SelectedIndex = 3 And c21.SelectedIndex = 0 Then
             Dim rep As New bodje_p_mt_9n
@@ -238,9 +241,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
         End If
         '************************************rep10-1********************************************
         If (c11.SelectedIndex = 0 Or c11.SelectedIndex = 4) And c21.SelectedIndex = 1 Then
@@ -283,9 +287,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
         End If
         If c11.SelectedIndex = 1 And c21.SelectedIndex = 1 Then
             Dim rep As New bodje_p_10n_m
@@ -323,9 +328,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
 
         End If
         If c11.SelectedIndex = 2 And c21.SelectedIndex = 1 Then
@@ -364,9 +370,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
 
         End If
         If c11.SelectedIndex = 3 And c21.SelectedIndex = 1 Then
@@ -405,9 +412,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
 
         End If
         '************************************rep11-1********************************************
@@ -768,9 +776,10 @@ Partial Public Class Form_Budget_Tafrig
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then rep.Dispose() : Exit Sub
                 rep.PrintToPrinter(1, True, 1, 1000)
             End If
+            rep.Dispose()
 
         End If
     End Sub
