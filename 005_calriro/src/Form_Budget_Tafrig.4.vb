@@ -649,12 +649,13 @@ Partial Public Class Form_Budget_Tafrig
 
         Else
             If Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق چاپ شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
-                Exit Sub
+                aShya.Dispose() : Exit Sub
             Else
                 ' Prints one collated copy of pages 1 through 1000 only.
                 aShya.PrintToPrinter(1, True, 1, 1000)
             End If
         End If
+        aShya.Dispose()
 
     End Sub
 
