@@ -252,7 +252,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -319,7 +321,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -384,7 +388,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -455,7 +461,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -534,7 +542,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -611,7 +621,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
@@ -688,7 +700,9 @@ Partial Public Class Form_Budget_Tafrig
             Try
                 DataAdapter.Fill(DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rpr.Dispose()
+                Exit Sub
             End Try
 
             rpr.SetDataSource(DataTable)
