@@ -286,7 +286,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
         Try
             ' Jumps to the highest document number in scope and reloads it.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=1 and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=1 and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
@@ -305,7 +305,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
         Try
             ' Next document: the smallest number above the current one.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=1 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=1 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
@@ -324,7 +324,7 @@ Partial Public Class Form_Kh_AsnadDarjaryanVosol1
         End If
         Try
             ' Previous document: the largest number below the current one.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=1 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=1 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
