@@ -1075,4 +1075,33 @@ Public Class TreasuryTests
             Assert.Equal("###يك تريليون و دويست و پنجاه ميليارد و سيصد ریال", words)
         End Using
     End Sub
+
+    ' A taxpayer sheet opened again by its number (typed into the number box after New) is not the
+    ' sheet this window made: Enter in its description is refused as opened by another user, and
+    ' the description it was saved with stays.
+    <Fact>
+    Public Sub TaxpayerSheetOpenedAgainByItsNumberKeepsItsDescription()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from DaramadTax1 where salmali=@y and code_dy='0'; delete from DaramadTax2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "بانک ملی", 1, 1, 3)
+            Account(y, "فروش آب", 4, 2, 7)
+            Dim seen = ClickThrough(w.Item("ثبتدرآمدپایانهمودیانToolStripMenuItem1"),
+                Sub(f)
+                    Press(f, "NewToolStripButton")
+                    Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
+                    TypeIn(f, "TextBox3", "فروش آب")
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
+                    SheetLine(Ctl(Of DataGridView)(f, "DataGridView1"), "402007", "3", "120000")
+                    Dim number As String = Ctl(Of Control)(f, "TextBox1").Text
+                    Press(f, "NewToolStripButton")
+                    TypeIn(f, "TextBox1", number)
+                    TypeIn(f, "TextBox3", "فروش برق")
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
+                End Sub,
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"))
+            Assert.True(seen.Any(Function(m) m.Contains("توسط کاربر دیگری باز شده است")), String.Join(" / ", seen))
+            Assert.Equal({"فروش آب"}, Query("select sharh from DaramadTax1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray())
+        End Using
+    End Sub
 End Class
