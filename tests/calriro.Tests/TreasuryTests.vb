@@ -1104,4 +1104,34 @@ Public Class TreasuryTests
             Assert.Equal({"فروش آب"}, Query("select sharh from DaramadTax1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray())
         End Using
     End Sub
+
+    ' The taxpayer sheet's store request (برگ درخواست از انبار) shows the sheet's line in the viewer:
+    ' its account code, quantity and unit price.
+    <Fact>
+    Public Sub TaxpayerSheetStoreRequestShowsItsLine()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from DaramadTax1 where salmali=@y and code_dy='0'; delete from DaramadTax2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Account(y, "بانک ملی", 1, 1, 3)
+            Account(y, "فروش آب", 4, 2, 7)
+            Dim printed As String = Nothing
+            Dim seen = ClickThrough(w.Item("ثبتدرآمدپایانهمودیانToolStripMenuItem1"),
+                Sub(f)
+                    Press(f, "NewToolStripButton")
+                    Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
+                    TypeIn(f, "TextBox3", "فروش آب")
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.Enter)
+                    SheetLine(Ctl(Of DataGridView)(f, "DataGridView1"), "402007", "3", "120000")
+                    Press(f, "برگدرخواستازانبارToolStripMenuItem")
+                End Sub,
+                Sub(p) Choose(Ctl(Of DataGridView)(p, "DataGridView3"), Function(r) Bound(r, "code_g") = "1" AndAlso Bound(r, "code_m") = "3"),
+                Sub(g)
+                    Dim viewer = CType(Member(g, "CrystalReportViewer1"), Control)
+                    Dim lines = viewer.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Where(Function(p) p.Text = "DaramadTax2").Select(Function(p) CType(p.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)).SingleOrDefault()
+                    If lines IsNot Nothing Then printed = String.Join("/", lines.Rows.Cast(Of DataRow).Select(Function(r) r("code_h").ToString().Trim() & ":" & Val(r("tadad").ToString()) & ":" & Val(r("mab_bad").ToString())))
+                End Sub)
+            Assert.True(printed IsNot Nothing, String.Join(" / ", seen))
+            Assert.Equal("402007:3:120000", printed)
+        End Using
+    End Sub
 End Class
