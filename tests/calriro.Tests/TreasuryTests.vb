@@ -1134,4 +1134,48 @@ Public Class TreasuryTests
             Assert.Equal("402007:3:120000", printed)
         End Using
     End Sub
+
+    ' The collection register (اسناد در جریان وصول) takes the two cheques at the cashbox (400,000 and
+    ' 100,000, due); the collected-cheques window (اسناد وصول شده) lists them, both ticked give their
+    ' count and total, and the first unticked leaves the second's amount.
+    <Fact>
+    Public Sub CollectedChequeUntickedLeavesTheOthersTotal()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft1kh where salmali=@y and Noe in (1,2)", args:={"@y", y})
+                Dim totals As New List(Of String)
+                Dim tick = Sub(f As Form, row As DataGridViewRow, value As Boolean)
+                               Dim g = row.DataGridView
+                               g.CurrentCell = row.Cells(0)
+                               g.BeginEdit(False)
+                               CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = value
+                               g.NotifyCurrentCellDirty(True)
+                               g.EndEdit()
+                               Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                               totals.Add(Ctl(Of Control)(f, "t2").Text & ":" & Ctl(Of Control)(f, "t1").Text)
+                           End Sub
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", {1})
+                seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem5"),
+                    Sub(f)
+                        Press(f, "ButtonX1")
+                        For Each r In Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).ToList()
+                            tick(f, r, True)
+                        Next
+                    End Sub))
+                totals.Clear()
+                seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem6"),
+                    Sub(f)
+                        Press(f, "ButtonX1")
+                        Dim rows = Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).ToList()
+                        rows.ForEach(Sub(r) tick(f, r, True))
+                        tick(f, rows.First(Function(r) Trim(r.Cells(5).Value & "") = "123456"), False)
+                    End Sub))
+                Assert.Equal({"1:400,000", "2:500,000", "1:100,000"}, totals.ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
 End Class
