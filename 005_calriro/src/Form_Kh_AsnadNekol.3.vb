@@ -63,7 +63,7 @@ Partial Public Class Form_Kh_AsnadNekol
         Try
             ' Last record: the highest code_d for this year and branch. If the lookup throws, the
             ' number box is cleared.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=3 and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where    Noe=3 and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
@@ -80,7 +80,7 @@ Partial Public Class Form_Kh_AsnadNekol
         Try
             ' Next record: the smallest code_d above the current number. From an empty box, Val
             ' gives 0, so this finds the first record.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=3 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=3 and  code_d>'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
 
             DgShowKoli()
         Catch ex As Exception
@@ -97,7 +97,7 @@ Partial Public Class Form_Kh_AsnadNekol
         End If
         Try
             ' Previous record: the largest code_d below the current number.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=3 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT max(code_d) FROM  daryaft1kh  where   Noe=3 and  code_d<'" & Val(TextBoxX1.Text) & "' and  salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
@@ -113,7 +113,7 @@ Partial Public Class Form_Kh_AsnadNekol
         End If
         Try
             ' First record: the lowest code_d for this year and branch.
-            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=3 and   salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.Int16).ToString)
+            TextBoxX1.Text = Val(objDbfunctions.FunQry("SELECT min(code_d) FROM  daryaft1kh  where   Noe=3 and   salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='1'  ", ClsFunction.DataType.Int16).ToString)
             DgShowKoli()
         Catch ex As Exception
             TextBoxX1.Clear()
