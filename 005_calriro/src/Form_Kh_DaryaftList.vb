@@ -96,11 +96,11 @@ Partial Public Class Form_Kh_DaryaftList
         code_gv_daramad = 0
         code_zv_daramad = 0
         ' The range is rebuilt from set_data.salmali on every reset, so the default always spans
-        ' that year from month 01 day 01 to month 12 day 29. With salmali 1400 the boxes read
+        ' that year from month 01 day 01 to the last day of month 12. With salmali 1400 the boxes read
         ' "1400/01/01" and "1400/12/29". The "yyyy/MM/dd" text layout with zero-padded parts must
         ' match whatever parses these boxes.
         t1.Text = set_data.salmali.ToString & "/01/01"
-        t2.Text = set_data.salmali.ToString & "/12/29"
+        t2.Text = set_data.salmali.ToString & "/12/" & New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(set_data.salmali)), 12).ToString("00")
 
         ' Focus goes to t9 last, after every box is refilled.
         t9.Focus()

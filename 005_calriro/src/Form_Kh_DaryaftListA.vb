@@ -78,10 +78,10 @@ Partial Public Class Form_Kh_DaryaftListA
         code_gv_daramad = 0
         code_zv_daramad = 0
         ' The range is built as text in year/month/day form from set_data.salmali, so a salmali of
-        ' 1402 gives "1402/01/01" here and "1402/12/29" below. Both ends are rebuilt on every
+        ' 1402 gives "1402/01/01" here and "1402/12/29" below (30 in a leap year). Both ends are rebuilt on every
         ' reset, so dates the user typed are discarded.
         t1.Text = set_data.salmali.ToString + "/01/01"
-        t2.Text = set_data.salmali.ToString + "/12/29"
+        t2.Text = set_data.salmali.ToString + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(set_data.salmali)), 12).ToString("00")
         ' Focus is moved only after all fields are filled, so the cursor starts in t9 with the
         ' defaults already shown.
         t9.Focus()
