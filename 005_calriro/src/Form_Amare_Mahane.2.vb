@@ -44,7 +44,7 @@ Partial Public Class Form_Amare_Mahane
             ' min_date and max_date keep their previous values.
             If Trim(ComboBox3.Text) = Trim(ComboBox3.Items(0)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/01/01"
-                ' Months 1 to 6 end on day 31, months 7 to 11 on day 30, and month 12 on day 29.
+                ' Months 1 to 6 end on day 31, months 7 to 11 on day 30, and month 12 on day 29, or 30 in a leap year.
                 max_date = RTrim(Mid(smali, 1, 4)) + "/01/31"
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(1)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/02/01"
@@ -78,7 +78,7 @@ Partial Public Class Form_Amare_Mahane
                 max_date = RTrim(Mid(smali, 1, 4)) + "/11/30"
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(11)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/12/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/29"
+                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(12)) Then
                 ' Items 12 to 15 span several months from fixed start and end days: months 1 to 6,
                 ' months 7 to 12, months 1 to 9, and the whole year.
@@ -87,7 +87,7 @@ Partial Public Class Form_Amare_Mahane
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(13)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/07/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/29"
+                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(14)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/01/01"
@@ -95,7 +95,7 @@ Partial Public Class Form_Amare_Mahane
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(15)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/01/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/29"
+                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
 
             End If
 
