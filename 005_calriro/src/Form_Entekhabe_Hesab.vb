@@ -495,9 +495,9 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_yafte_sanad_kol.code_t2 = 0
                 Form_yafte_sanad_kol.code_t22 = 0
                 Form_search_sanad_kol.TextBox15.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
-                Form_search_sanad.TextBox14.Clear()
-                Form_search_sanad.TextBox13.Clear()
-                Form_search_sanad.TextBoxX2.Clear()
+                Form_search_sanad_kol.TextBox14.Clear()
+                Form_search_sanad_kol.TextBox13.Clear()
+                Form_search_sanad_kol.TextBoxX2.Clear()
             End If
 
             If Form_search_sanad_kol.noe = 2 And Form_search_sanad_kol.Visible = True Then
@@ -509,8 +509,8 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_yafte_sanad_kol.code_t12 = 0
                 Form_search_sanad_kol.TextBox6.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
 
-                Form_search_sanad.TextBox5.Clear()
-                Form_search_sanad.TextBoxX1.Clear()
+                Form_search_sanad_kol.TextBox5.Clear()
+                Form_search_sanad_kol.TextBoxX1.Clear()
 
             End If
             If Form_search_sanad_kol.noe = 5 And Form_search_sanad_kol.Visible = True Then
@@ -522,8 +522,8 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_yafte_sanad_kol.code_t22 = 0
 
                 Form_search_sanad_kol.TextBox14.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
-                Form_search_sanad.TextBox13.Clear()
-                Form_search_sanad.TextBoxX2.Clear()
+                Form_search_sanad_kol.TextBox13.Clear()
+                Form_search_sanad_kol.TextBoxX2.Clear()
 
 
             End If
@@ -538,7 +538,7 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_yafte_sanad_kol.code_t12 = 0
                 Form_search_sanad_kol.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
 
-                Form_search_sanad.TextBoxX1.Clear()
+                Form_search_sanad_kol.TextBoxX1.Clear()
             End If
             If Form_search_sanad_kol.noe = 6 And Form_search_sanad_kol.Visible = True Then
                 Form_search_sanad_kol.TextBox16.Text = Trim(DataGridView1.CurrentRow.Cells.Item(1).Value.ToString)
@@ -549,7 +549,7 @@ Partial Public Class Form_Entekhabe_Hesab
                 Form_search_sanad_kol.TextBox13.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
                 Form_yafte_sanad_kol.code_t22 = 0
 
-                Form_search_sanad.TextBoxX2.Clear()
+                Form_search_sanad_kol.TextBoxX2.Clear()
 
             End If
 
