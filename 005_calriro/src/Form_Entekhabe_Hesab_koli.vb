@@ -532,8 +532,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                 End If
 
                 ' Only the first side's depth changes. Deeper first-side values (code_t1,
-                ' code_t12, TextBox1, TextBoxX1) are reset, and TextBox5, which mode 6 fills, is
-                ' emptied too.
+                ' code_t12, TextBox1, TextBoxX1) are reset; the second side is left as it is.
                 If Form_search_sanad.noe = 2 And Form_search_sanad.Visible = True Then
                     Form_search_sanad.TextBox4.Text = Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString)
                     Form_search_sanad.code_g1 = Val(Me.DataGridView1.CurrentRow.Cells(2).Value.ToString)
@@ -543,7 +542,6 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_search_sanad.code_t12 = 0
                     Form_search_sanad.TextBox2.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
                     Form_search_sanad.TextBox1.Clear()
-                    Form_search_sanad.TextBox5.Clear()
                     Form_search_sanad.TextBoxX1.Clear()
 
                 End If
@@ -672,12 +670,12 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t22 = 0
                     Form_search_sanad_kol.TextBox15.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
-                    Form_search_sanad.TextBox6.Clear()
-                    Form_search_sanad.TextBox14.Clear()
-                    Form_search_sanad.TextBox5.Clear()
-                    Form_search_sanad.TextBox13.Clear()
-                    Form_search_sanad.TextBoxX1.Clear()
-                    Form_search_sanad.TextBoxX2.Clear()
+                    Form_search_sanad_kol.TextBox6.Clear()
+                    Form_search_sanad_kol.TextBox14.Clear()
+                    Form_search_sanad_kol.TextBox5.Clear()
+                    Form_search_sanad_kol.TextBox13.Clear()
+                    Form_search_sanad_kol.TextBoxX1.Clear()
+                    Form_search_sanad_kol.TextBoxX2.Clear()
                 End If
 
 
@@ -689,9 +687,9 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t2 = 0
                     Form_yafte_sanad_kol.code_t22 = 0
                     Form_search_sanad_kol.TextBox15.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
-                    Form_search_sanad.TextBox14.Clear()
-                    Form_search_sanad.TextBox13.Clear()
-                    Form_search_sanad.TextBoxX2.Clear()
+                    Form_search_sanad_kol.TextBox14.Clear()
+                    Form_search_sanad_kol.TextBox13.Clear()
+                    Form_search_sanad_kol.TextBoxX2.Clear()
                 End If
 
                 If Form_search_sanad_kol.noe = 2 And Form_search_sanad_kol.Visible = True Then
@@ -703,9 +701,9 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t12 = 0
                     Form_search_sanad_kol.TextBox6.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
-                    Form_search_sanad.TextBox5.Clear()
+                    Form_search_sanad_kol.TextBox5.Clear()
 
-                    Form_search_sanad.TextBoxX1.Clear()
+                    Form_search_sanad_kol.TextBoxX1.Clear()
 
                 End If
 
@@ -718,8 +716,8 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t2 = 0
                     Form_yafte_sanad_kol.code_t22 = 0
                     Form_search_sanad_kol.TextBox14.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
-                    Form_search_sanad.TextBox13.Clear()
-                    Form_search_sanad.TextBoxX2.Clear()
+                    Form_search_sanad_kol.TextBox13.Clear()
+                    Form_search_sanad_kol.TextBoxX2.Clear()
 
                 End If
 
@@ -732,7 +730,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t12 = 0
                     Form_search_sanad_kol.TextBox5.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
 
-                    Form_search_sanad.TextBoxX1.Clear()
+                    Form_search_sanad_kol.TextBoxX1.Clear()
 
                 End If
 
@@ -745,7 +743,7 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                     Form_yafte_sanad_kol.code_t2 = Val(Me.DataGridView1.CurrentRow.Cells(5).Value.ToString)
                     Form_search_sanad_kol.TextBox13.Text = Trim(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
                     Form_yafte_sanad_kol.code_t22 = 0
-                    Form_search_sanad.TextBoxX2.Clear()
+                    Form_search_sanad_kol.TextBoxX2.Clear()
                 End If
 
 
@@ -1648,8 +1646,8 @@ Partial Public Class Form_Entekhabe_Hesab_koli
 
                     End If
 
-                    ' Second side at the m depth. t2 is reset and the first-side TextBoxX1 and t12
-                    ' are emptied as well; m1 and t1 are left unchanged.
+                    ' Second side at the m depth. t2 and the second-side TextBoxX4 and t22 are
+                    ' reset; the first side is left unchanged.
                     If Form_Taraze_Tafzili.Visible = True And Form_Taraze_Tafzili.noe = 4 Then
                         Form_Taraze_Tafzili.TextBox8.Text = Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString)
                         Form_Taraze_Tafzili.m2 = Val(Me.DataGridView1.CurrentRow.Cells(4).Value.ToString)
@@ -1658,8 +1656,8 @@ Partial Public Class Form_Entekhabe_Hesab_koli
                         Form_Taraze_Tafzili.t2 = 0
 
                         Form_Taraze_Tafzili.TextBox14.Text = ""
-                        Form_Taraze_Tafzili.TextBoxX1.Text = ""
-                        Form_Taraze_Tafzili.t12 = 0
+                        Form_Taraze_Tafzili.TextBoxX4.Text = ""
+                        Form_Taraze_Tafzili.t22 = 0
                         Form_Taraze_Tafzili.TextBoxX3.Text = ""
 
                     End If
