@@ -108,4 +108,26 @@ Public Class TrialBalanceTests
             Assert.Equal("6,000", result)
         End Using
     End Sub
+
+    ' "دفتر معین": "حذف فیلتر" after choosing the reference-number range puts the ledger back on its
+    ' date range, from the year's first voucher date to its last, with the number range off.
+    <Fact>
+    Public Sub RemovingTheLedgerFilterReturnsToTheDateRange()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Dim first As String = Left(set_data.date_roze, 4) & "/01/15"
+            For Each v In {({"1", first, "7"}), ({"2", set_data.date_roze, "9"})}
+                Exec("insert into sanad1 (salmali,code_s,Atf,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@a,@d,N'سند',1,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@s", v(0), "@a", v(2), "@d", v(1)})
+            Next
+            Dim shown As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem22"),
+                Sub(f)
+                    Ctl(Of ComboBox)(f, "ComboBox7").SelectedIndex = 1
+                    Press(f, "ToolStripButton1")
+                    shown = Ctl(Of RadioButton)(f, "RadioButton2").Checked & " " & Ctl(Of Control)(f, "TextBox3").Text & " " & Ctl(Of Control)(f, "TextBox4").Text & " [" & Ctl(Of Control)(f, "TextBox1").Text & "]"
+                End Sub)
+            Assert.True(shown = "True " & first & " " & set_data.date_roze & " []", shown & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
 End Class
