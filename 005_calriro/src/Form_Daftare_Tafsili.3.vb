@@ -9,10 +9,11 @@ Partial Public Class Form_Daftare_Tafsili
     ''' least 1. Otherwise the index assignments throw.
     ''' </summary>
     Private Sub reset()
+        ' Set before the toggles, since its SelectedIndexChanged checks RadioButton1.
+        ComboBox7.SelectedIndex = 0
         RadioButton2.Checked = True
         RadioButton1.Checked = True
         RadioButton2.Checked = True
-        ComboBox7.SelectedIndex = 0
         TextBox5.Clear()
         TextBox6.Clear()
         TextBox7.Clear()
