@@ -186,7 +186,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
             If dt_ms_etabar_pishnahadi_last.Rows.Count > 0 Then A6 = Val(dt_ms_etabar_pishnahadi_last.Rows(0).Item(0).ToString)
 
             dt1.Rows.Add(Trim(Dt_tafsili.Rows(i).Item(0).ToString), _
-                         Trim(Dt_tafsili.Rows(i).Item(1).ToString), A3, A4, A5, A6)
+                         Trim(Dt_tafsili.Rows(i).Item(1).ToString), A3, A6)
         Next
         If dt1.Rows.Count < 1 Then Exit Sub
 
