@@ -51,7 +51,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         Dt_tafsili = objDbfunctions.FunQry("select code_h,name_t,code_g,code_k,code_m,code_t from tafsili_hasab where  salmali=" & Trim(id_salmali) & "   and (code_g=7 and code_k=3 ) and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable)
         If Dt_tafsili.Rows.Count < 0 Then Exit Sub
         Dim dt1, dt_ms_etabar_pishnahadi_last, dt_max_sal_mali As New DataTable
-        Dim A3, A4, A5, A6 As Integer
+        Dim A3, A4, A5, A6 As Long
         Dim select_field As String
         dt_max_sal_mali = objDbfunctions.FunQry(" select payan from sal_mali where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code=" & Val(id_salmali) & " ", ClsFunction.DataType.DataTable)
         ' The year is the first four characters of the period's end date, so "1402/12/29" gives
@@ -161,7 +161,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani1
         Dt_tafsili = objDbfunctions.FunQry("select code_h,name_t,code_g,code_k,code_m,code_t from tafsili_hasab where  salmali=" & Trim(id_salmali) & "   and (code_g=7 and code_k=3 ) and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable)
         If Dt_tafsili.Rows.Count < 0 Then Exit Sub
         Dim dt1, dt_ms_etabar_pishnahadi_last, dt_max_sal_mali As New DataTable
-        Dim A3, A4, A5, A6 As Integer
+        Dim A3, A4, A5, A6 As Long
         Dim select_field As String
         dt_max_sal_mali = objDbfunctions.FunQry(" select payan from sal_mali where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code=" & Val(id_salmali) & " ", ClsFunction.DataType.DataTable)
         If dt_max_sal_mali.Rows.Count > 0 Then sal_mali_last = Val(Mid(dt_max_sal_mali.Rows(0).Item(0).ToString, 1, 4))
