@@ -35,7 +35,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Dim cl2 As Integer = 0
 
             Dim cl3 As Integer = 0
-            Dim cl4 As Integer = 0
+            Dim cl4 As Long = 0
 
 
             Dim FldMosavebe As String
@@ -51,9 +51,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 dtrw = objDbfunctions.FunQry("select sum(" & FldMosavebe & ") from budje_pishnahadi_hazineomrani_manabetamin  where " & noe_filde & "manbae_tamin <>'' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_g='" & Val(dt_parent.Rows.Item(i).Item("code_g").ToString) & "' and code_k='" & Val(dt_parent.Rows.Item(i).Item("code_k").ToString) & "' and code_m='" & Val(dt_parent.Rows.Item(i).Item("code_m").ToString) & "'  and code_t='" & Val(dt_parent.Rows.Item(i).Item("code_t").ToString) & "'  ", ClsFunction.DataType.DataTable)
 
                 If dtrw.Rows.Count > 0 Then
-                    ' A SUM with no matching rows gives NULL, which Val turns into 0. cl4 is an
-                    ' Integer, so the Double from Val is rounded, and a total above 2,147,483,647
-                    ' throws an OverflowException.
+                    ' A SUM with no matching rows gives NULL, which Val turns into 0. cl4 is a
+                    ' Long, so the Double from Val is rounded to a whole amount.
                     cl4 = Val(dtrw.Rows(0).Item(0).ToString)
                 End If
                 ' cl1, cl2 and cl3 are never assigned, so columns 3 to 5 always hold 0. Only the
@@ -166,7 +165,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
             Dim cl2 As Integer = 0
 
             Dim cl3 As Integer = 0
-            Dim cl4 As Integer = 0
+            Dim cl4 As Long = 0
 
 
             Dim FldMosavebe As String
@@ -179,8 +178,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Omrani99
                 dtrw = objDbfunctions.FunQry("select sum(" & FldMosavebe & ") from budje_pishnahadi_hazineomrani_manabetamin  where " & noe_filde & "manbae_tamin <>'' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_g='" & Val(dt_parent.Rows.Item(i).Item("code_g").ToString) & "' and code_k='" & Val(dt_parent.Rows.Item(i).Item("code_k").ToString) & "' and code_m='" & Val(dt_parent.Rows.Item(i).Item("code_m").ToString) & "'  and code_t='" & Val(dt_parent.Rows.Item(i).Item("code_t").ToString) & "'  ", ClsFunction.DataType.DataTable)
 
                 If dtrw.Rows.Count > 0 Then
-                    ' As in the proposal export, an empty sum becomes 0, and a total beyond the
-                    ' Integer range throws.
+                    ' As in the proposal export, an empty sum becomes 0, and the total is held
+                    ' in a Long.
                     cl4 = Val(dtrw.Rows(0).Item(0).ToString)
                 End If
                 ' Only the amendment total is real here; the "approved" column is the constant 0
