@@ -288,4 +288,46 @@ Public Class VillageBudgetTests
             Clear(y)
         End Using
     End Sub
+
+    ' "برآورد هزینه های عمرانی" (the civil-works proposal, Form_Budget_Pishnahadi_Hazine_Omrani99
+    ' from 1399 on): a project registered in the proposal, picked with New (F2) and "همه" in the
+    ' picker, has its registration taken back with "برگشت ثبت - F8" and answering Yes, so it is open
+    ' for editing again and stays unregistered when the window closes; its address is kept.
+    <Fact>
+    Public Sub RegisteredProjectIsTakenBack()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        set_narmafzar.NoeMali = 1
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim del As String = "delete from budje_date where salmali=@y and" & Unit & "; delete from budje_pishnahadi_hazineomrani where salmali=@y and" & Unit & "; delete from zirgroh_vabaste where salmali=@y and code_groh=9 and code_da='0' and code_dy='0'"
+                Exec(del, args:={"@y", y})
+                Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,code_m1,code_m2,code_m3,code_boje,name_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,9,3,0,0,0,'903',N'تملک',@c),(@y,9,3,1,0,0,'903001',N'عمران شهری',@c),(@y,9,3,1,1,1,'903001001001',N'پروژه آزمون',@c)".Replace("@c", Codes), args:={"@y", y})
+                Exec("insert into budje_pishnahadi_hazineomrani (salmali,code_g,code_k,code_m,code_t,code_t2,pi_address,pi_sabt,code_a,code_sh,code_b,code_da,code_dy) values (@y,9,3,1,1,1,N'خیابان آزمون',1," & Codes & ")", args:={"@y", y})
+                Dim before As Boolean = False, after As Boolean = False
+                Dim seen = ClickThrough(w.Item("OmraniPishnahadi"),
+                    Sub(f)
+                        Press(f, "ToolStripButton6")
+                        before = CType(Member(f, "SaveToolStripButton"), ToolStripItem).Enabled
+                        Press(f, "ToolStripButton1")
+                        after = CType(Member(f, "SaveToolStripButton"), ToolStripItem).Enabled
+                    End Sub,
+                    Sub(p)
+                        Ctl(Of ComboBox)(p, "cm1").SelectedIndex = 0
+                        Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
+                        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = "903001001001")
+                        Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(1, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+                        grid.CurrentCell = row.Cells(1)
+                        Press(p, "ToolStripButton1")
+                    End Sub)
+                Dim saved = Query("select pi_sabt, pi_address from budje_pishnahadi_hazineomrani where salmali=@y and code_g=9 and code_t2=1 and" & Unit, args:={"@y", y})
+                Assert.True(saved.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.True("False/True/False/خیابان آزمون" = before & "/" & after & "/" & saved.Rows(0)(0).ToString() & "/" & saved.Rows(0)(1).ToString().Trim(),
+                            before & "/" & after & "/" & saved.Rows(0)(0).ToString() & "/" & saved.Rows(0)(1).ToString() & " / " & String.Join(" / ", seen))
+                Exec(del, args:={"@y", y})
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
 End Class
