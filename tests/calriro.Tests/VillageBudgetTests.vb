@@ -330,4 +330,45 @@ Public Class VillageBudgetTests
             set_narmafzar.NoeMali = kind
         End Try
     End Sub
+
+    ' The civil-works proposal's picker (New, "همه", the project's row and its button).
+    Private Shared Sub PickProject(p As Form, code_h As String)
+        Ctl(Of ComboBox)(p, "cm1").SelectedIndex = 0
+        Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = code_h)
+        Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(1, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+        grid.CurrentCell = row.Cells(1)
+        Press(p, "ToolStripButton1")
+    End Sub
+
+    ' In the civil-works proposal a project is picked and then another one in its place (New each
+    ' time); once the window is closed no lock of this user is left on either, so another user
+    ' can open the first project again.
+    <Fact>
+    Public Sub ProjectPickedBeforeAnotherIsNotLeftLocked()
+        Dim kind As Integer = set_narmafzar.NoeMali
+        set_narmafzar.NoeMali = 1
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Dim del As String = "delete from budje_date where salmali=@y and" & Unit & "; delete from budje_pishnahadi_hazineomrani where salmali=@y and" & Unit & "; delete from zirgroh_vabaste where salmali=@y and code_groh=9 and code_da='0' and code_dy='0'"
+                Exec(del, args:={"@y", y})
+                Exec("insert into zirgroh_vabaste (salmali,code_groh,code_m,code_m1,code_m2,code_m3,code_boje,name_m,code_a,code_sh,code_b,code_da,code_dy) values (@y,9,3,0,0,0,'903',N'تملک',@c),(@y,9,3,1,0,0,'903001',N'عمران شهری',@c),(@y,9,3,1,1,1,'903001001001',N'پروژه یکم',@c),(@y,9,3,1,1,2,'903001001002',N'پروژه دوم',@c)".Replace("@c", Codes), args:={"@y", y})
+                Dim shown As String = ""
+                Dim seen = ClickThrough(w.Item("OmraniPishnahadi"),
+                    Sub(f)
+                        Press(f, "ToolStripButton6")
+                        Press(f, "ToolStripButton6")
+                        shown = Ctl(Of Control)(f, "t3").Text
+                    End Sub,
+                    Sub(p) PickProject(p, "903001001001"),
+                    Sub(p) PickProject(p, "903001001002"))
+                Dim locks = Query("select code from FrmFlag where CodeKarbar=@k and FrmName like 'Form_Budget_Pishnahadi_Hazine_Omrani99%'", sys:=True, args:={"@k", set_data.code})
+                Assert.True("پروژه دوم" = shown.Trim() AndAlso locks.Rows.Count = 0, shown & " / locks " & String.Join(",", locks.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString())) & " / " & String.Join(" / ", seen))
+                Exec(del, args:={"@y", y})
+            End Using
+        Finally
+            set_narmafzar.NoeMali = kind
+        End Try
+    End Sub
 End Class
