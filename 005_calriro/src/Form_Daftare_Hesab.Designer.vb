@@ -254,6 +254,7 @@ Partial Class Form_Daftare_Hesab
         Me.TextBoxX1.ReadOnly = True
         Me.TextBoxX1.Size = New System.Drawing.Size(71, 21)
         Me.TextBoxX1.TabIndex = 33
+        Me.TextBoxX1.TabStop = False
         Me.TextBoxX1.type = calriro.fensaroTexbox.type.Normal
         Me.TextBoxX1.WatermarkText = "کد حساب"
         '
@@ -334,6 +335,7 @@ Partial Class Form_Daftare_Hesab
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(204, 21)
         Me.TextBox6.TabIndex = 12
+        Me.TextBox6.TabStop = False
         Me.TextBox6.type = calriro.fensaroTexbox.type.Normal
         Me.TextBox6.WatermarkText = "انتخاب حساب با کلیک روی آیکن"
         '

@@ -15,9 +15,9 @@ Partial Public Class Form_Daftare_Hesab
         nomayash()
     End Sub
 
-    ''' <summary>The account boxes are filled by the pickers only; focus moves on to Button1.</summary>
+    ''' <summary>The account boxes are filled by the pickers only; focus stays on the read-only TextBox5.</summary>
     Private Sub TextBox5_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Enter, TextBox6.Enter, TextBoxX1.Enter
-        Me.ActiveControl = Button1
+        Me.ActiveControl = TextBox5
     End Sub
 
     ''' <summary>Voucher-number range: from the first to the last voucher of the year, as in Form_Daftare_Kol11.</summary>

@@ -803,6 +803,7 @@ Partial Class Form_Daftare_Kol11
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(220, 21)
         Me.TextBox6.TabIndex = 12
+        Me.TextBox6.TabStop = False
         Me.TextBox6.type = calriro.fensaroTexbox.type.Normal
         Me.TextBox6.WatermarkText = "انتخاب حساب با کلیک روی آیکن"
         '

@@ -40,9 +40,9 @@ Partial Public Class Form_Daftare_Kol11
     End Sub
 
     Private Sub TextBoxX1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.Enter, TextBox6.Enter
-        ' Entering either account box moves focus to Button1, so keystrokes never land in TextBox5
-        ' or TextBox6.
-        Me.ActiveControl = Button1
+        ' Entering either account box leaves focus on the read-only TextBox5, so keystrokes never
+        ' land in TextBox6 and Enter reaches TextBox5_KeyDown.
+        Me.ActiveControl = TextBox5
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
