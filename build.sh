@@ -88,9 +88,13 @@ for t in tests/*/*.??proj; do
   hang="--blame-hang-timeout 5m --blame-hang-dump-type none"
   dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?
   # A host that died after its last test (the blame collector says all tests finished) keeps its results.
+  # Else the project runs again on fresh databases: the dead run's test left its rows behind.
   if grep -q "Test host process crashed" obj/test.log; then
     if grep -q "All tests finished running" obj/test.log; then rc=0
-    else dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?; fi
+    else
+      bash stubs/SqlServer/stop.sh; rm -rf obj/sqldata; bash stubs/SqlServer/start.sh || fail=1
+      dotnet test -nologo "$t" $hang 2>&1 | tee obj/test.log; rc=$?
+    fi
   fi
   [ $rc = 0 ] || fail=1
   line=$(grep -E "(Passed|Failed)! +- Failed: +[0-9]+, Passed: +[0-9]+" obj/test.log | tail -1)
