@@ -312,14 +312,7 @@ Public Class VillageBudgetTests
                         Press(f, "ToolStripButton1")
                         after = CType(Member(f, "SaveToolStripButton"), ToolStripItem).Enabled
                     End Sub,
-                    Sub(p)
-                        Ctl(Of ComboBox)(p, "cm1").SelectedIndex = 0
-                        Dim grid = Ctl(Of DataGridView)(p, "DataGridView1")
-                        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = "903001001001")
-                        Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(1, row.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
-                        grid.CurrentCell = row.Cells(1)
-                        Press(p, "ToolStripButton1")
-                    End Sub)
+                    Sub(p) PickProject(p, "903001001001"))
                 Dim saved = Query("select pi_sabt, pi_address from budje_pishnahadi_hazineomrani where salmali=@y and code_g=9 and code_t2=1 and" & Unit, args:={"@y", y})
                 Assert.True(saved.Rows.Count = 1, String.Join(" / ", seen))
                 Assert.True("False/True/False/خیابان آزمون" = before & "/" & after & "/" & saved.Rows(0)(0).ToString() & "/" & saved.Rows(0)(1).ToString().Trim(),
