@@ -39,6 +39,8 @@ Partial Public Class Form_Amare_Mahane
             ' example, "1402/01/01" with the third month picked gives "1402/03/01" to
             ' "1402/03/31".
             Dim smali As String = Trim(dt.Rows(0).Item(0).ToString)
+            ' The year's last day: Esfand 29, or 30 in a leap year.
+            Dim akharSal As String = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
 
             ' With Option Compare Text these comparisons ignore case. If the text matches no item,
             ' min_date and max_date keep their previous values.
@@ -78,7 +80,7 @@ Partial Public Class Form_Amare_Mahane
                 max_date = RTrim(Mid(smali, 1, 4)) + "/11/30"
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(11)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/12/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
+                max_date = akharSal
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(12)) Then
                 ' Items 12 to 15 span several months from fixed start and end days: months 1 to 6,
                 ' months 7 to 12, months 1 to 9, and the whole year.
@@ -87,7 +89,7 @@ Partial Public Class Form_Amare_Mahane
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(13)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/07/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
+                max_date = akharSal
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(14)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/01/01"
@@ -95,7 +97,7 @@ Partial Public Class Form_Amare_Mahane
 
             ElseIf Trim(ComboBox3.Text) = Trim(ComboBox3.Items(15)) Then
                 min_date = RTrim(Mid(smali, 1, 4)) + "/01/01"
-                max_date = RTrim(Mid(smali, 1, 4)) + "/12/" + New System.Globalization.PersianCalendar().GetDaysInMonth(CInt(Val(Mid(smali, 1, 4))), 12).ToString("00")
+                max_date = akharSal
 
             End If
 
