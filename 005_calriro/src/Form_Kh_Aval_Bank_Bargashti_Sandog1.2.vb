@@ -41,6 +41,7 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
                 t4.Clear()
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
         ' GroupBox1 stays visible only when NoeMali is 4.
