@@ -77,7 +77,7 @@ Partial Public Class Form_Kh_Aval_Bank_Bargashti_Sandog1
                         sqlcom3.ExecuteNonQuery()
 
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 Next
 
