@@ -497,6 +497,12 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
                             cmd.Parameters.AddWithValue("@code_m_bank", Val(dt_b_ta.Rows(0)("code_mb").ToString))
                             cmd.Parameters.AddWithValue("@code_t_bank", Val(dt_b_ta.Rows(0)("code_tb").ToString))
                             cmd.Parameters.AddWithValue("@code_t2_bank", Val(dt_b_ta.Rows(0)("code_t2b").ToString))
+                        Else
+                            cmd.Parameters.AddWithValue("@code_g_bank", 0)
+                            cmd.Parameters.AddWithValue("@code_k_bank", 0)
+                            cmd.Parameters.AddWithValue("@code_m_bank", 0)
+                            cmd.Parameters.AddWithValue("@code_t_bank", 0)
+                            cmd.Parameters.AddWithValue("@code_t2_bank", 0)
                         End If
 
                     End If
