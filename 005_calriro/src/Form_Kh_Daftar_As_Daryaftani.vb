@@ -110,7 +110,12 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani
             End If
 
         Catch ex As Exception
-
+            ListBox3.Clear()
+            ListBox7.Clear()
+            ListBox1.Clear()
+            ListBox2.Clear()
+            ListBox6.Clear()
+            ListBox5.Clear()
 
         End Try
 
