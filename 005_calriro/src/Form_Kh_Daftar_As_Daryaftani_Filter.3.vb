@@ -38,7 +38,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani_Filter
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then t17.Focus()
         If e.KeyCode = Keys.F1 Then
             noe = 2
-            If g1 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & g2 & "' and code_k='" & k2 & "' and  code_m='" & m2 & "' and  code_t='" & tr2 & "' and code_t2='" & tr22 & "' )"
+            If g2 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & g2 & "' and code_k='" & k2 & "' and  code_m='" & m2 & "' and  code_t='" & tr2 & "' and code_t2='" & tr22 & "' )"
             Form_entakhab_hasab_vabaste11.ShowDialog()
             Form_entakhab_hasab_vabaste11.shart = ""
             noe = 0
@@ -71,7 +71,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani_Filter
         If e.KeyCode = Keys.F1 Then
             ' 11 and 12 mark the t70 and t72 lookups, alongside 1 and 2 for t13 and t15.
             noe = 11
-            If g1 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & gd1 & "' and code_k='" & kd1 & "' and  code_m='" & md1 & "' and  code_t='" & td1 & "' and code_t2='" & td12 & "' )"
+            If gd1 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & gd1 & "' and code_k='" & kd1 & "' and  code_m='" & md1 & "' and  code_t='" & td1 & "' and code_t2='" & td12 & "' )"
             Form_entakhab_hasab_vabaste11.ShowDialog()
             Form_entakhab_hasab_vabaste11.shart = ""
             noe = 0
@@ -79,12 +79,12 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani_Filter
     End Sub
 
     Private Sub t72_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t72.KeyDown
-        If e.KeyCode = Keys.Up Then t30.Focus()
+        If e.KeyCode = Keys.Up Then t70.Focus()
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then t58.Focus()
 
         If e.KeyCode = Keys.F1 Then
             noe = 12
-            If g1 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & gd2 & "' and code_k='" & kd2 & "' and  code_m='" & md2 & "' and  code_t='" & td2 & "' and code_t2='" & td22 & "' )"
+            If gd2 > 0 Then Form_entakhab_hasab_vabaste11.shart = "and (code_g='" & gd2 & "' and code_k='" & kd2 & "' and  code_m='" & md2 & "' and  code_t='" & td2 & "' and code_t2='" & td22 & "' )"
             Form_entakhab_hasab_vabaste11.ShowDialog()
             Form_entakhab_hasab_vabaste11.shart = ""
             noe = 0
@@ -92,7 +92,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani_Filter
     End Sub
 
     Private Sub t58_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t58.KeyDown
-        If e.KeyCode = Keys.Up Then t19.Focus()
+        If e.KeyCode = Keys.Up Then t72.Focus()
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then t59.Focus()
     End Sub
 
