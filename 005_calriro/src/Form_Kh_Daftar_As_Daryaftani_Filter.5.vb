@@ -181,7 +181,7 @@ Partial Public Class Form_Kh_Daftar_As_Daryaftani_Filter
     End Sub
     Private Sub t46_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles t46.KeyDown
         If e.KeyCode = Keys.Up Then
-            Me.t44.Focus()
+            Me.t45.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             Me.t47.Focus()
