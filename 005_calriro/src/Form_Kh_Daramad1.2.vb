@@ -63,7 +63,7 @@ Partial Public Class Form_Kh_Daramad1
 
                 DataGridView1.CurrentRow.Cells(37).Value = Trim(ts.Rows(0)(6).ToString)
                 If c_edite Then
-                    objDbfunctions.FunQry("delete from  daramad_daramad  where  id='" & Val(DataGridView1.CurrentRow.Cells(33).Value.ToString) & "'  and salmali='" & id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                    Dim deleteText As String = "delete from  daramad_daramad  where  id='" & Val(DataGridView1.CurrentRow.Cells(33).Value.ToString) & "'  and salmali='" & id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
 
                     Dim cmd = New SqlClient.SqlCommand
                     cmd.Connection = ClsFunction.setcon()
@@ -84,15 +84,23 @@ Partial Public Class Form_Kh_Daramad1
                     cmd.Parameters.AddWithValue("@code_da", code_da)
                     cmd.Parameters.AddWithValue("@code_dy", code_dy)
                     Try
+                        cmd.Transaction = cmd.Connection.BeginTransaction()
+                        Dim insertText As String = cmd.CommandText
+                        cmd.CommandText = deleteText
                         cmd.ExecuteNonQuery()
+                        cmd.CommandText = insertText
+                        cmd.ExecuteNonQuery()
+                        cmd.Transaction.Commit()
                     Catch ex As Exception
-
+                        If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
 
                 End If
 
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 
@@ -153,6 +161,7 @@ Partial Public Class Form_Kh_Daramad1
                 End If
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 
