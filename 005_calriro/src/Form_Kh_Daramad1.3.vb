@@ -55,7 +55,14 @@ Partial Public Class Form_Kh_Daramad1
             End If
 
         Catch ex As Exception
-
+            If DataGridView1.CurrentRow IsNot Nothing Then
+                DataGridView1.CurrentRow.Cells(25).Value = 0
+                DataGridView1.CurrentRow.Cells(26).Value = 0
+                DataGridView1.CurrentRow.Cells(27).Value = 0
+                DataGridView1.CurrentRow.Cells(28).Value = 0
+                DataGridView1.CurrentRow.Cells(29).Value = 0
+            End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Return bool1
     End Function
