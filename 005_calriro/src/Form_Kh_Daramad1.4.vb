@@ -77,7 +77,6 @@ Partial Public Class Form_Kh_Daramad1
         End If
 
         If DataGridView1.CurrentCell.ColumnIndex = 2 Then
-            objDbfunctions.FunQry("delete from  daramad_daramad  where  id='" & Val(DataGridView1.CurrentRow.Cells(33).Value.ToString) & "'  and salmali='" & id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             Dim dtanbar As New DataTable
             dtanbar = objDbfunctions.FunQry("select *  from  daramad_daramad  where  id='" & Val(DataGridView1.CurrentRow.Cells(33).Value.ToString) & "'  and salmali='" & id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtanbar.Rows.Count = 1 Then
