@@ -404,7 +404,7 @@ Partial Public Class Form_Kh_Daramad1
         End Try
     End Sub
 
-    Private Sub Tab2_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab2.TabIndexChanged
+    Private Sub Tab2_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab2.SelectedTabChanged
         ' Tab 0 focuses t1. Any other tab focuses t51, the first field of the keyboard chain.
         If Tab2.SelectedTabIndex = 0 Then
             t1.Focus()
