@@ -59,10 +59,11 @@ Partial Public Class Form_Kh_Daramad1
     Private Sub مروردرآمدToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles مروردرآمدToolStripMenuItem.Click
         Try
             Form_Kh_moro_Daramad1.ShowDialog()
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
             ' Disposing the default instance makes the next open create a fresh form.
             Form_Kh_moro_Daramad1.Dispose()
-        Catch ex As Exception
-
         End Try
 
     End Sub
