@@ -57,12 +57,13 @@ Partial Public Class Form_Kh_Darkhast1
     End Sub
 
     Private Sub t1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.Leave
-        If Trim(t1.Text) <> "" Then
-            insert()
-        End If
         If test_shabake() = False Then
             Pmsgbox.ShowMessage(1, " کد شماره " + t1.Text + " توسط کاربر " + namekarbar + " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Me.t1.Focus()
+            Exit Sub
+        End If
+        If Trim(t1.Text) <> "" Then
+            insert()
         End If
 
 
@@ -88,6 +89,16 @@ Partial Public Class Form_Kh_Darkhast1
         Else
 
 
+            Dim del As New SqlCommand("delete from FrmFlag where CodeKarbar=@CodeKarbar and FrmName=@FrmName and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
+            del.Parameters.AddWithValue("@CodeKarbar", If(code, ""))
+            del.Parameters.AddWithValue("@FrmName", Name.Trim())
+            del.Parameters.AddWithValue("@salmali", id_salmali)
+            del.Parameters.AddWithValue("@code_a", If(code_a, ""))
+            del.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+            del.Parameters.AddWithValue("@code_b", If(code_b, ""))
+            del.Parameters.AddWithValue("@code_da", If(code_da, ""))
+            del.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+            del.ExecuteNonQuery()
             If Val(t1.Text) > 0 Then
                 objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code & "','" & Name.Trim() & "','" & t1.Text.Trim().Replace("'", "''") & "','" & id_salmali & "','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", ClsFunction.DataType.DataTable)
             End If
@@ -148,7 +159,7 @@ Partial Public Class Form_Kh_Darkhast1
                 TextBox22.Text = t1.Text
                 objDbfunctions.FunQry(" update darkhast1 set falag='1' where code_d='" & TextBox22.Text.Replace("'", "''") & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
 
