@@ -90,6 +90,7 @@ Partial Public Class Form_Kh_Darkhast1
                 If Not dt.Rows(i)("name_t2").ToString.Trim = "" Then s = s & "/" & dt.Rows(i)("name_t2").ToString.Trim
                 If Not dt.Rows(i)("name_g").ToString.Trim = "" Then s = s & "/" & dt.Rows(i)("name_g").ToString.Trim
                 If Not dt.Rows(i)("name_z").ToString.Trim = "" Then s = s & "/" & dt.Rows(i)("name_z").ToString.Trim
+                If dt.Rows(i)("name_k").ToString.Trim = "" AndAlso s.StartsWith("/") Then s = s.Substring(1)
                 ' For code_g 10001 to 10004 the fixed text replaces the path, whatever names were
                 ' joined.
                 If dt.Rows(i)("code_g").ToString.Trim = "10001" Then s = "كمك از محل درآمدهاي عمومي(بابت تعهدات قطعي شده سنواتي )"
@@ -143,7 +144,7 @@ Partial Public Class Form_Kh_Darkhast1
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
