@@ -305,7 +305,7 @@ Partial Public Class Form_Kh_Darkhast1
         Else
             i = 1
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) = 0 Then
 
         End If
 
@@ -430,7 +430,7 @@ Partial Public Class Form_Kh_Darkhast1
 
         ' F1 on column 2 opens the cost-centre account lookup only for unregistered requests, and
         ' only when the column 1 code contains one of these two account codes.
-        If e.KeyCode = Keys.F1 And Val(t4.Text) = 0 And DataGridView1.CurrentCell.ColumnIndex = 2 And (InStr(DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim, "607002") > 0 Or InStr(DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim, "608002") > 0) Then
+        If e.KeyCode = Keys.F1 And Val(t4.Text) = 0 And DataGridView1.CurrentCell.ColumnIndex = 2 And (InStr(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value).Trim, "607002") > 0 Or InStr(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value).Trim, "608002") > 0) Then
 
             Form_entakhab_hasab_vabasteMarkazHazine3.noe = 1000
             ' Each value passes through Val first, so only numeric text reaches the filter string.
@@ -491,7 +491,7 @@ Partial Public Class Form_Kh_Darkhast1
             End If
             ' A zero or blank amount records the cell position in m and k, shows an error and
             ' exits before any row is inserted.
-            If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+            If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) = 0 Then
 
                 m = DataGridView1.CurrentCell.RowIndex : k = DataGridView1.CurrentCell.ColumnIndex
                 ShowMessage(1, "لطفا مبلغ را  وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -500,14 +500,14 @@ Partial Public Class Form_Kh_Darkhast1
             End If
             Try
                 ' Enter on the amount cell of the last row calls insert1. Errors from it are
-                ' swallowed.
+                ' shown to the user.
                 If DataGridView1.CurrentCell.ColumnIndex = 6 And DataGridView1.CurrentCell.RowIndex = DataGridView1.Rows.Count - 1 Then
                     e.Handled = False
                     insert1()
 
                 End If
             Catch ex As Exception
-
+                ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
