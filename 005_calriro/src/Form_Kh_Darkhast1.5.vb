@@ -46,7 +46,7 @@ Partial Public Class Form_Kh_Darkhast1
 
             Form_sabt_sanada.ShowDialog()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -102,21 +102,27 @@ Partial Public Class Form_Kh_Darkhast1
                         If ans = Windows.Forms.DialogResult.Yes Then
                             Dim Cmd_del As New SqlClient.SqlCommand
                             Cmd_del.Connection = setcon()
+                            Dim tr As SqlTransaction = Cmd_del.Connection.BeginTransaction()
+                            Cmd_del.Transaction = tr
                             Cmd_del.CommandText = " delete from  sanad2  where code_s=" & Val(t4.Text) & " and  sh_atf=@sh_atf and  " & toPersianSQL(" noe_atf=N'درخواست' ") & " and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
                             Cmd_del.CommandType = CommandType.Text
                             Cmd_del.Parameters.AddWithValue("@sh_atf", t1.Text)
-                            Cmd_del.ExecuteNonQuery()
 
                             Dim Cmd_up As New SqlClient.SqlCommand
-                            Cmd_up.Connection = setcon()
+                            Cmd_up.Connection = Cmd_del.Connection
+                            Cmd_up.Transaction = tr
                             Cmd_up.CommandText = " update darkhast1 set sanad=@sanad where code_d=@code_d and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
                             Cmd_up.CommandType = CommandType.Text
                             Cmd_up.Parameters.AddWithValue("@sanad", "")
                             Cmd_up.Parameters.AddWithValue("@code_d", t1.Text)
                             Try
+                                Cmd_del.ExecuteNonQuery()
                                 Cmd_up.ExecuteNonQuery()
+                                tr.Commit()
                             Catch ex As Exception
-
+                                tr.Rollback()
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Sub
                             End Try
 
                             t4.Text = ""
@@ -128,7 +134,7 @@ Partial Public Class Form_Kh_Darkhast1
                     set_sabt()
                 End If
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
             Try
                 DataGridView1.CurrentCell = Nothing
