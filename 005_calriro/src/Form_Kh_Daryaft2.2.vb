@@ -29,12 +29,6 @@ Partial Public Class Form_Kh_Daryaft2
         If shtagirt.Rows.Count > 0 Then
         Else
 
-            If Val(t1.Text) > 0 Then
-                objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)" & _
-                                              "values('" & set_data.code & "','" & Me.Name.Trim & "','" & Replace(t1.Text.Trim, "'", "''") & "','" & id_salmali & "','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')")
-
-            End If
-
             Dim shekayat As New DataTable
             shekayat = objDbfunctions.FunQry(" SELECT     date, sharh, sanad, falag, nagde, code_g_daryaftkonande, code_k_daryaftkonande, code_m_daryaftkonande, code_t_daryaftkonande, " & _
                                              "  code_t2_daryaftkonande, code_gv_daryaftkonande, code_zv_daryaftkonande, code_h_daryaftkonande, name_daryaftkonande, " & _
@@ -91,6 +85,11 @@ Partial Public Class Form_Kh_Daryaft2
                 db_show()
                 db_show3()
                 TextBox22.Text = t1.Text
+                If Val(t1.Text) > 0 Then
+                    objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)" & _
+                                                  "values('" & set_data.code & "','" & Me.Name.Trim & "','" & Replace(t1.Text.Trim, "'", "''") & "','" & id_salmali & "','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')")
+
+                End If
                 objDbfunctions.FunQry(" update daryaft1 set falag='1' where code_d='" & Replace(TextBox22.Text, "'", "''") & "' and salmali='" & id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
 
                 Dim shp2 As New DataTable
