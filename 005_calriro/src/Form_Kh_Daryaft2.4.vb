@@ -141,7 +141,7 @@ Partial Public Class Form_Kh_Daryaft2
                 cmd.Parameters.AddWithValue("@code_zv_daramad", code_zv_daramad)
                 ' Thousands separators are removed before the conversion, so "1,250,000" becomes
                 ' 1250000. An empty t13 or t22 makes CDec throw, and the outer Catch then skips
-                ' the whole save without a message.
+                ' the whole save and shows the error.
                 cmd.Parameters.AddWithValue("@mablag_nagd", CDec(Replace(t13.Text, ",", "")))
                 cmd.Parameters.AddWithValue("@sh_phish", Trim(t14.Text))
                 cmd.Parameters.AddWithValue("@shomare_parvand1", Trim(t3.Text))
@@ -185,7 +185,7 @@ Partial Public Class Form_Kh_Daryaft2
                     Try
                         cmd4.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 End If
 
@@ -193,12 +193,13 @@ Partial Public Class Form_Kh_Daryaft2
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
     ''' <summary>
     ''' Saves the current grid row to daryaft2, matched by the header key plus the row number r
-    ''' taken from cell 0. Any conversion error skips the whole update without a message.
+    ''' taken from cell 0. Any conversion error skips the whole update and shows the error.
     ''' </summary>
     Public Sub sabt2()
         Try
@@ -255,6 +256,7 @@ Partial Public Class Form_Kh_Daryaft2
             cmd3.ExecuteNonQuery()
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
