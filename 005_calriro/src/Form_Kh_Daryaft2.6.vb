@@ -167,11 +167,11 @@ Partial Public Class Form_Kh_Daryaft2
                 Try
                     rpt.PrintToPrinter(1, True, 1, 1000)
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Next
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 #End Region
