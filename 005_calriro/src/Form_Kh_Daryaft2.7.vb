@@ -181,10 +181,9 @@ Partial Public Class Form_Kh_Daryaft2
                      " select         mablag_nagd,code_gv_daramad,code_zv_daramad,date  from daryaft1  where     daryaft1.sharh = N'بابت ديرکرد' and  daryaft1.date<='" & Replace(t2.Text, "'", "''") & "'   and code_g_daramad='" & code_g_daramad & "' and code_k_daramad='" & code_k_daramad & "' and  code_m_daramad='" & code_m_daramad & "' and code_t_daramad='" & code_t_daramad & "' and code_t2_daramad='" & code_t2_daramad & "'     and mablag_nagd>0  "
                 strwhere = strwhere & " union all " & _
                   " select         mab_bas,code_goroh,code_zirgoroh,date_s from sanad where    sharh_articl = N'بابت ديرکرد' and    date_s<='" & Replace(t2.Text, "'", "''") & "'  and code_g='" & code_g_daramad & "' and code_k='" & code_k_daramad & "' and  code_m='" & code_m_daramad & "' and code_t='" & code_t_daramad & "' and code_t2='" & code_t2_daramad & "'   and code_goroh>0 and  mab_bas>0 and    (( noe<>2 and noe<>1 )   or  noe  is null) and (noe_atf='' or noe_atf is null )   "
-                ' One row comes back per date, ordered by date, and only row 0 is read. So the
-                ' message shows the total for the earliest late-fee date, not the total over all
-                ' dates.
-                strwhere = strwhere & " select sum(mablag_chek) as mabv,code_gv_daramad,code_zv_daramad,date, ROW_NUMBER() OVER(ORDER BY code_gv_daramad ASC,code_zv_daramad ASC,date ASC) AS R   from  #TempUsers as a where code_gv_daramad>0   " & whereRds & " group by code_gv_daramad,code_zv_daramad,date order by  code_gv_daramad,code_zv_daramad,date "
+                ' One row comes back for the subscriber, holding the total over all late-fee
+                ' dates, and only row 0 is read.
+                strwhere = strwhere & " select sum(mablag_chek) as mabv,code_gv_daramad,code_zv_daramad   from  #TempUsers as a where code_gv_daramad>0   " & whereRds & " group by code_gv_daramad,code_zv_daramad order by  code_gv_daramad,code_zv_daramad "
                 dt2 = objDbfunctions.FunQry(strwhere, ClsFunction.DataType.DataTable)
                 If dt2.Rows.Count > 0 Then
                     r.SetParameterValue("mabdj", "مبلغ " & Val(dt2.Rows(0).Item(0).ToString).ToString("N0") & " بابت ديرکرد دریافت شد")
