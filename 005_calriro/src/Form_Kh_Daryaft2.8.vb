@@ -6,8 +6,8 @@ Partial Public Class Form_Kh_Daryaft2
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs only when NoeMali is 4. The outer Try swallows every error, so a failing step silently
-    ''' ends the handler without showing or counting the print.
+    ''' Runs only when NoeMali is 4. The outer Try shows any error, and a failing step ends the
+    ''' handler without showing or counting the print.
     ''' </summary>
     Private Sub چاپقراردادبدونجریمهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپقراردادبدونجریمهToolStripMenuItem.Click
         Try
@@ -93,9 +93,8 @@ Partial Public Class Form_Kh_Daryaft2
                 ds2 = objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh = GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv_daramad & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv_daramad & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g_daramad & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k_daramad & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m_daramad & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t_daramad & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
                 If ds2.Rows.Count > 0 Then
                     IdGa = ds2.Rows(0).Item("IdGa").ToString.Trim
-                    ' A non-numeric GimatGA fails this conversion and aborts the whole handler
-                    ' through the outer Catch.
-                    GimatGa = ds2.Rows(0).Item("GimatGA").ToString.Trim
+                    ' An empty GimatGA reads as 0; thousands separators are removed first.
+                    GimatGa = Val(Replace(ds2.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     ' Only a participation of exactly 50 halves both values, for example
                     ' 580,000,000 to 290,000,000. Any other percentage keeps them whole.
                     ' Math.Round rounds halves to even.
@@ -106,8 +105,8 @@ Partial Public Class Form_Kh_Daryaft2
                 End If
 
                 ' msbj totals column 10 of both tariff forms. The first is computed at today's
-                ' date and the second at the t2 date. Each has its own Try, so if one fails the
-                ' other's total is still kept.
+                ' date and the second at the t2 date. If either fails, the error ends the handler
+                ' before the report is shown.
                 Dim msbj As Double = 0
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = TextboxX_fensaro1.Text.Trim
@@ -127,6 +126,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = TextboxX_fensaro1.Text.Trim
@@ -144,6 +144,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 rpt.SetParameterValue("msbj", msbj)
@@ -163,6 +164,9 @@ Partial Public Class Form_Kh_Daryaft2
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
                 ' ShowDialog blocks until the viewer closes.
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rpt.Close()
+                rpt.Dispose()
 
                 ' The counter is incremented after the viewer closes, whether or not anything was
                 ' printed. It increments every row matching the group and subgroup.
@@ -172,6 +176,7 @@ Partial Public Class Form_Kh_Daryaft2
 
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
