@@ -110,6 +110,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
 
 
                 End Try
@@ -130,6 +131,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
 
 
                 End Try
@@ -156,7 +158,11 @@ Partial Public Class Form_Kh_Daryaft2
 
                 dtb = objDbfunctions.FunQry(strsql2, ClsFunction.DataType.DataTable)
                 If dtb.Rows.Count > 0 Then
-                    mosharekatC22.SetParameterValue("mabdj", "مبلغ " & Val(dtb.Rows(0).Item(0).ToString).ToString("N0") & " بابت ديرکرد دریافت شد")
+                    Dim mabdj As Double = 0
+                    For Each r As DataRow In dtb.Rows
+                        mabdj += Val(r.Item(0).ToString)
+                    Next
+                    mosharekatC22.SetParameterValue("mabdj", "مبلغ " & mabdj.ToString("N0") & " بابت ديرکرد دریافت شد")
                 Else
                     mosharekatC22.SetParameterValue("mabdj", "")
                 End If
@@ -193,6 +199,7 @@ Partial Public Class Form_Kh_Daryaft2
 
         Catch ex As Exception
 
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 End Class
