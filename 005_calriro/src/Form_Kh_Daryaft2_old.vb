@@ -86,10 +86,10 @@ Partial Public Class Form_Kh_Daryaft2
                     ' The link row for this receipt line is deleted and then inserted again, so
                     ' the save replaces any earlier row rather than adding to it. The insert reads
                     ' cells 13 to 17, 35 and 36, so they must be filled before this step.
-                    objDbfunctions.FunQry("delete from  daryaft_daramad " _
-                        & " where  id='" & CStr(Val(DataGridView1.CurrentRow.Cells(33).Value.ToString)) & "'  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
                     Dim conr9a As New SqlClient.SqlCommand
                     conr9a.Connection = ClsFunction.setcon()
+                    Dim conr9d As New SqlClient.SqlCommand("delete from  daryaft_daramad " _
+                        & " where  id='" & CStr(Val(DataGridView1.CurrentRow.Cells(33).Value.ToString)) & "'  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", conr9a.Connection)
                     conr9a.CommandText = "insert into daryaft_daramad(id, code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad, salmali, mablag_chek,code_gv_daramad,code_zv_daramad ,  code_a, code_sh, code_b, code_da, code_dy)values(@id,@code_g_daramad,@code_k_daramad,@code_m_daramad,@code_t_daramad,@code_t2_daramad,@salmali,@mablag_chek,@code_gv_daramad,@code_zv_daramad ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
                     ' Val of an empty cell 33 is 0, so a row without an id is saved under id 0.
                     conr9a.Parameters.AddWithValue("@id", Val(DataGridView1.CurrentRow.Cells(33).Value.ToString))
@@ -108,16 +108,26 @@ Partial Public Class Form_Kh_Daryaft2
                     conr9a.Parameters.AddWithValue("@code_da", code_da)
                     conr9a.Parameters.AddWithValue("@code_dy", code_dy)
                     Try
+                        ' The transaction is on the shared connection, so it is begun here and always
+                        ' ended below; one left open would fail every other query on it.
+                        conr9a.Transaction = conr9a.Connection.BeginTransaction()
+                        conr9d.Transaction = conr9a.Transaction
+                        conr9d.ExecuteNonQuery()
                         conr9a.ExecuteNonQuery()
+                        conr9a.Transaction.Commit()
 
                     Catch ex As Exception
-
+                        If conr9a.Transaction IsNot Nothing Then conr9a.Transaction.Rollback()
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                            MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 End If
 
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         Return (result)
