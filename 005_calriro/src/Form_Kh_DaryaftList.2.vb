@@ -101,8 +101,8 @@ Partial Public Class Form_Kh_DaryaftList
     End Sub
 
     Public Sub chpBasarbargMostagim()
-        ' The outer catch is empty, so an error on one row ends the whole loop without a message,
-        ' and later marked rows are not printed.
+        ' An error on one row ends the whole loop with an error message, and later marked rows
+        ' are not printed.
         Try
             ' Nothing happens unless NoeMali is 4 and the grid has rows.
             If set_narmafzar.NoeMali = 4 And GridEX1.RowCount > 0 Then
@@ -133,6 +133,8 @@ Partial Public Class Form_Kh_DaryaftList
                         ' Prints 2 collated copies of pages 1 to 1000. Direct printing never asks
                         ' about reprints and never changes PrintOragM.
                         frmMosharexat.PrintToPrinter(2, True, 1, 1000)
+                        frmMosharexat.Close()
+                        frmMosharexat.Dispose()
                         axTprt = True
                     End If
 
@@ -147,7 +149,7 @@ laX1:
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
 
@@ -168,8 +170,8 @@ laX1:
                         If dt.Rows.Count > 0 Then
                             GoTo la2
                         End If
-                        Dim frmMosharexat = New mosharekat
-                        ' This builds the same mosharekat report and filter as
+                        Dim frmMosharexat = New mosharekatA
+                        ' This builds the mosharekatA report with the same filter as
                         ' chpBasarbargMostagim.
                         frmMosharexat.RecordSelectionFormula = "  ({daryaftmaliprint.code_d}<>0 or  ({daryaftmaliprint.code_d}=0 and  {daryaftmaliprint.noe}<>3)) and  {daryaftmaliprint.code_a}='" & set_data.code_a & "'  and {daryaftmaliprint.code_sh}='" & set_data.code_sh & "' and {daryaftmaliprint.code_b}='" & set_data.code_b & "' and {daryaftmaliprint.code_da}='" & set_data.code_da & "' and {daryaftmaliprint.code_dy}='" & set_data.code_dy & "'  and {daryaftmaliprint.code_g_daramad}=" & Val(GridEX1.GetRow(i).Cells(6).Value.ToString) & "  and {daryaftmaliprint.code_k_daramad}=" & Val(GridEX1.GetRow(i).Cells(7).Value.ToString) & " and {daryaftmaliprint.code_m_daramad}=" & Val(GridEX1.GetRow(i).Cells(8).Value.ToString) & " and {daryaftmaliprint.code_t_daramad}=" & Val(GridEX1.GetRow(i).Cells(9).Value.ToString) & " and {daryaftmaliprint.code_t2_daramad}=" & Val(GridEX1.GetRow(i).Cells(10).Value.ToString) & "  and {daryaftmaliprint.code_gv_daramad}=" & Val(GridEX1.GetRow(i).Cells(11).Value.ToString) & " and {daryaftmaliprint.code_zv_daramad}=" & Val(GridEX1.GetRow(i).Cells(12).Value.ToString) & " and {daryaftmaliprint.vaziat}<>'bargashti'  and {daryaftmaliprint.vaziat}<>'odati'  "
                         Dim tit As String = Trim(GridEX1.GetRow(i).Cells(1).Value.ToString)
@@ -189,7 +191,7 @@ la2:
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
 
