@@ -179,6 +179,7 @@ Partial Public Class Form_Kh_DaryaftList
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = TextboxX_fensaro2.Text.Trim
@@ -198,6 +199,7 @@ Partial Public Class Form_Kh_DaryaftList
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 rpt_mosharekat.SetParameterValue("msbj", mablagSmt_jarayem)
@@ -226,7 +228,11 @@ Partial Public Class Form_Kh_DaryaftList
             End If
 
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
 End Class
