@@ -207,10 +207,9 @@ Partial Public Class Form_Kh_DaryaftList
 
                 str_union1 = str_union1 & " select         mab_bas,code_goroh,code_zirgoroh,date_s from sanad where    sharh_articl = N'بابت ديرکرد' and    date_s<='" & date_pardakht & "'  and code_g='" & code_g_daramad & "' and code_k='" & code_k_daramad & "' and  code_m='" & code_m_daramad & "' and code_t='" & code_t_daramad & "' and code_t2='" & code_t2_daramad & "'   and code_goroh>0 and  mab_bas>0 and    (( noe<>2 and noe<>1 )   or  noe  is null) and (noe_atf='' or noe_atf is null )   "
 
-                ' Only row 0 of this result reaches the report. It is the total for the earliest
-                ' date, because rows are grouped per date and sorted by group, subgroup and date.
-                ' Later dates are left off the text.
-                str_union1 = str_union1 & " select sum(mablag_chek) as mabv,code_gv_daramad,code_zv_daramad,date, ROW_NUMBER() OVER(ORDER BY code_gv_daramad ASC,code_zv_daramad ASC,date ASC) AS R   from  #TempUsers as a where code_gv_daramad>0   " & strshashkhas & " group by code_gv_daramad,code_zv_daramad,date order by  code_gv_daramad,code_zv_daramad,date "
+                ' Only row 0 of this result reaches the report. It is the total over all dates
+                ' for the group and subgroup, because rows are grouped per group and subgroup.
+                str_union1 = str_union1 & " select sum(mablag_chek) as mabv,code_gv_daramad,code_zv_daramad, ROW_NUMBER() OVER(ORDER BY code_gv_daramad ASC,code_zv_daramad ASC) AS R   from  #TempUsers as a where code_gv_daramad>0   " & strshashkhas & " group by code_gv_daramad,code_zv_daramad order by  code_gv_daramad,code_zv_daramad "
 
                 dtashkhas = objDbfunctions.FunQry(str_union1, ClsFunction.DataType.DataTable)
                 If dtashkhas.Rows.Count > 0 Then
@@ -244,9 +243,13 @@ Partial Public Class Form_Kh_DaryaftList
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gv_daramad & "' and code_m='" & code_zv_daramad & "'  ", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
-            ' Any failure in the whole method, not only a missing selection, ends here with the
-            ' same message. Nothing is counted as printed.
-            ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ' A missing selection shows the select-a-row message; any other failure shows its
+            ' own message. Nothing is counted as printed.
+            If GridEX1.CurrentRow Is Nothing Then
+                ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
 
         End Try
     End Sub
