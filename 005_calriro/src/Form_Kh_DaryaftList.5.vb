@@ -53,7 +53,11 @@ Partial Public Class Form_Kh_DaryaftList
             Form_Kh_Daryaft2PrintSotodeh.ShowDialog()
 
         Catch ex As Exception
-
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
 
@@ -203,8 +207,8 @@ Partial Public Class Form_Kh_DaryaftList
                         noechk = "نیم"
                     End If
                 End If
-                ' msbj adds up column 10 from both calculator forms. Each runs in its own Try, so
-                ' if one fails, msbj keeps whatever that form had added before the failure.
+                ' msbj adds up column 10 from both calculator forms. Each runs in its own Try, and
+                ' if one fails the exception is passed on, so no contract is shown.
                 Dim msbj As Double
                 msbj = 0
                 Try
@@ -230,6 +234,7 @@ Partial Public Class Form_Kh_DaryaftList
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 Try
@@ -254,6 +259,7 @@ Partial Public Class Form_Kh_DaryaftList
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 frp2.SetParameterValue("ShDaftar", Form_Kh_Daryaft2PrintSotodeh.t1.Text.Trim)
@@ -279,6 +285,9 @@ Partial Public Class Form_Kh_DaryaftList
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = frp2
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                frp2.Close()
+                frp2.Dispose()
                 ' The counter rises once the viewer closes, whether or not the report was actually
                 ' printed. It is skipped if any earlier step threw.
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gv & "' and code_m='" & code_zv & "'  ", DataType.DataTable)
