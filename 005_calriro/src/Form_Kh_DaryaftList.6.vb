@@ -7,7 +7,7 @@ Partial Public Class Form_Kh_DaryaftList
 
             ' Cells 6 to 12 must hold the seven income-code levels in the order g, k, m, t, t2,
             ' gv, zv. Val turns non-numeric text into "0". With no current row or an empty cell,
-            ' the exception is caught and no dialog opens.
+            ' no dialog opens and the catch below says why.
             Dim cgd As String = Val(GridEX1.CurrentRow.Cells(6).Value.ToString)
             Dim cgk As String = Val(GridEX1.CurrentRow.Cells(7).Value.ToString)
             Dim cgm As String = Val(GridEX1.CurrentRow.Cells(8).Value.ToString)
@@ -33,7 +33,11 @@ Partial Public Class Form_Kh_DaryaftList
             Form_Kh_Daryaft2PrintObsavo.ShowDialog()
 
         Catch ex As Exception
-
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
 
