@@ -54,7 +54,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
                 Dim noenoma As String
                 ' Cell 1 is trimmed and passed as the noenoma report parameter. A Nothing value
-                ' here throws, and the catch below reports it as a missing row selection.
+                ' here throws, and the catch below reports the error.
                 noenoma = Trim(GridEX1.CurrentRow.Cells(1).Value.ToString())
                 Report_A.SetParameterValue("noenoma", noenoma)
                 Form_gozaresh.CrystalReportViewer1.ReportSource = Report_A
@@ -67,9 +67,13 @@ Partial Public Class Form_Kh_DaryaftListA
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & Val(GridEX1.CurrentRow.Cells(11).Value.ToString()) & "' and code_m='" & Val(GridEX1.CurrentRow.Cells(12).Value.ToString()) & "'  ", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
-            ' Every failure lands here, including no current row, so the message always asks for a
-            ' row selection.
-            Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ' Every failure lands here. With no current row the message asks for a row
+            ' selection; otherwise it shows the error itself.
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
 
         End Try
     End Sub
@@ -131,8 +135,8 @@ Partial Public Class Form_Kh_DaryaftListA
                 Dim a As Integer = 0
                 Dim jam As Boolean = False
                 For a = 0 To GridEX1.RowCount - 1
-                    ' Any exception inside the loop ends it through the outer empty catch, with no
-                    ' message. Rows already sent to the printer stay printed.
+                    ' Any exception inside the loop ends it through the outer catch, which shows
+                    ' the error. Rows already sent to the printer stay printed.
                     If GridEX1.GetRow(a).Cells(13).Value = True Then
 
                         ' This assigns the form-level dt field, not a local.
@@ -150,6 +154,8 @@ Partial Public Class Form_Kh_DaryaftListA
 
                             ' Two collated copies, pages 1 through 1000.
                             Report_A.PrintToPrinter(2, True, 1, 1000)
+                            Report_A.Close()
+                            Report_A.Dispose()
                             ' jam becomes True only when at least one row was printed. If every
                             ' ticked row was blocked, the closing message asks the user to select
                             ' a row.
@@ -169,6 +175,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 
@@ -206,6 +213,8 @@ Partial Public Class Form_Kh_DaryaftListA
                             Report_A.SetParameterValue("noenoma", noenoma)
 
                             Report_A.PrintToPrinter(2, True, 1, 1000)
+                            Report_A.Close()
+                            Report_A.Dispose()
                             jam = True
                         End If
                     End If
@@ -222,6 +231,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
     End Sub
