@@ -122,6 +122,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = Me.TextboxX_fensaro2.Text.Trim
@@ -140,6 +141,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         Next
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
                 Dim sh_nkd As String = ""
                 sh_nkd = "  and code_gv_daramad=" & code_gvd & "and  (code_zv_daramad=" & code_zvd & " ) "
@@ -159,7 +161,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 Dim dtcrpt4daramad As DataTable
                 dtcrpt4daramad = objDbfunctions.FunQry(sqldaramadd, ClsFunction.DataType.DataTable)
                 If dtcrpt4daramad.Rows.Count > 0 Then
-                    Crpt.SetParameterValue("mabdj", "مبلغ " & Val(dtcrpt4daramad.Rows(0).Item(0).ToString).ToString("N0") & " بابت ديرکرد دریافت شد")
+                    Crpt.SetParameterValue("mabdj", "مبلغ " & Val(dtcrpt4daramad.Compute("Sum(mabv)", "").ToString).ToString("N0") & " بابت ديرکرد دریافت شد")
                 Else
                     Crpt.SetParameterValue("mabdj", "")
                 End If
@@ -186,7 +188,11 @@ Partial Public Class Form_Kh_DaryaftListA
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gvd & "' and code_m='" & code_zvd & "'  ", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
  
