@@ -194,10 +194,10 @@ Partial Public Class Form_Kh_Fish
         ' In mode 0, only the slips for the current working day are listed.
         If c1.SelectedIndex = 0 Then w = " and Date ='" & Replace(set_data.date_roze, "'", "''") & "' "
 
-        If c1.SelectedIndex = 0 Then w_top = " top(50)  "
-        If c1.SelectedIndex = 0 Then w_top = " top(100)  "
-        If c1.SelectedIndex = 0 Then w_top = " top(500)  "
-        If c1.SelectedIndex = 0 Then w_top = " top(1000)  "
+        If c1.SelectedIndex = 1 Then w_top = " top(50)  "
+        If c1.SelectedIndex = 2 Then w_top = " top(100)  "
+        If c1.SelectedIndex = 3 Then w_top = " top(500)  "
+        If c1.SelectedIndex = 4 Then w_top = " top(1000)  "
 
         ' The constant "a" column gives every row an unchecked selection box.
         dt = objDbfunctions.FunQry(" select " & w_top & "  CAST(0 AS bit) AS a,FishShow.* from FishShow where salmali='" & set_data.id_salmali & "'  and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'  " & w & " order by Id   ", ClsFunction.DataType.DataTable)
