@@ -145,7 +145,7 @@ Partial Public Class Form_Kh_Fish
 
     Private Sub Tdate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Tdate.KeyDown
 
-        If e.KeyCode = Keys.Up Then Tdate.Focus()
+        If e.KeyCode = Keys.Up Then TId.Focus()
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             If date1() = False Then
                 Tdate.Focus()
