@@ -115,7 +115,7 @@ Partial Public Class Form_Kh_Fish
             code_mb = Val(dt.Rows(0)("code_mb").ToString)
             code_tb = Val(dt.Rows(0)("code_tb").ToString)
             code_t2b = Val(dt.Rows(0)("code_t2b").ToString)
-            TMab.Tag = Val(Replace(TMab.Text, ",", ""))
+            TMab.Tag = Val(dt.Rows(0)("MablageFish").ToString)
             ChVosol.Checked = Convert.ToBoolean(dt.Rows(0)("vosol"))
             Tdate.Text = Trim(dt.Rows(0)("Date").ToString)
             TSanad.Text = Val(dt.Rows(0)("IdSanad").ToString)
