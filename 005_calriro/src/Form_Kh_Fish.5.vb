@@ -166,6 +166,17 @@ Partial Public Class Form_Kh_Fish
             ' The slip and its FishDaramad rows are removed by the same Id, year and scope.
             objDbfunctions.FunQry(" delete from  Fish   where  Id='" & Val(TId.Text) & "'  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", DataType.DataTable)
             objDbfunctions.FunQry(" delete from  FishDaramad   where  Id='" & Val(TId.Text) & "'  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", DataType.DataTable)
+            Dim unlock As New SqlClient.SqlCommand("delete from FrmFlag where FrmName=@FrmName and CodeKarbar=@CodeKarbar and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
+            unlock.Parameters.AddWithValue("@FrmName", Me.Name.Trim)
+            unlock.Parameters.AddWithValue("@CodeKarbar", set_data.code)
+            unlock.Parameters.AddWithValue("@code", TId.Text.Trim)
+            unlock.Parameters.AddWithValue("@salmali", set_data.id_salmali)
+            unlock.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+            unlock.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+            unlock.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+            unlock.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+            unlock.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+            unlock.ExecuteNonQuery()
             TId.Enabled = True
             reset()
         End If
@@ -181,7 +192,9 @@ Partial Public Class Form_Kh_Fish
     End Sub
     Private Sub GridEX1_CellEdited(ByVal sender As System.Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles GridEX1.CellEdited
 
-        ' Any failure here, such as having no current row, is swallowed silently.
+        ' A failure before the update is stored, such as having no current row, is shown to the
+        ' user. A failure in the TId refresh after the update is ignored.
+        Dim stored As Boolean = False
         Try
             ' Column 1 is the collected checkbox and column 2 holds the slip Id. A tick is written
             ' to Fish immediately, without going through Save.
@@ -192,6 +205,7 @@ Partial Public Class Form_Kh_Fish
                     vosol = 1
                 End If
                 objDbfunctions.FunQry("update Fish set vosol=" & vosol & " where id =" & Val(GridEX1.CurrentRow.Cells(2).Value.ToString) & "  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", DataType.DataTable)
+                stored = True
 
                 ' Clearing and re-setting the same Id makes TId raise its change events again for
                 ' that Id. If the text is not a whole number, the Integer assignment throws and
@@ -205,7 +219,9 @@ Partial Public Class Form_Kh_Fish
 
             End If
         Catch ex As Exception
-
+            If stored = False Then
+                ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
     End Sub
 
