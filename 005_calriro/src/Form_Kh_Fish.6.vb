@@ -84,7 +84,7 @@ Partial Public Class Form_Kh_Fish
                     Objreport.SetParameterValue("N1", "قبض پرداخت وجه به حساب " & set_data.name_shercat)
 
                     Objreport.SetParameterValue("Mabh", Abargh)
-                    Objreport.SetParameterValue("Maba", TMab.Text.Trim)
+                    Objreport.SetParameterValue("Maba", GridEX1.CurrentRow.Cells(4).Value.ToString.Trim)
                     ' Swaps the user-label prefix in the user name for the issuer label.
                     Objreport.SetParameterValue("s", set_data.name_karbar.Replace("کاربر : ", "صادر کننده "))
                     ' Every report parameter gets a value, even an empty one, because Crystal
@@ -143,15 +143,16 @@ Partial Public Class Form_Kh_Fish
                         For j = 0 To Dtdaramad.Rows.Count - 1
 
                             Try
+                                Dim Mablagh3 As String = Val(Dtdaramad.Rows(j).Item(2)).ToString("N0").Trim
                                 Mablagh += Val(CType(Dtdaramad.Rows(j).Item(2).ToString.Trim, String))
                                 If j = 0 Then
                                     Avarez1 = Dtdaramad.Rows(j).Item(0).ToString.Trim
                                     Avarez2 = Dtdaramad.Rows(j).Item(1).ToString.Trim
-                                    Avarez3 = Val(Dtdaramad.Rows(j).Item(2)).ToString("N0").Trim
+                                    Avarez3 = Mablagh3
                                 Else
                                     Avarez1 &= vbCrLf & Dtdaramad.Rows(j).Item(0).ToString.Trim
                                     Avarez2 &= vbCrLf & Dtdaramad.Rows(j).Item(1).ToString.Trim
-                                    Avarez3 &= vbCrLf & Val(Dtdaramad.Rows(j).Item(2)).ToString("N0").Trim
+                                    Avarez3 &= vbCrLf & Mablagh3
                                 End If
                             Catch ex As Exception
 
@@ -176,6 +177,8 @@ Partial Public Class Form_Kh_Fish
                     ' Grid printing sends one collated copy of pages 1 to 1000 straight to the
                     ' printer with no preview. The screen path shows a viewer dialog instead.
                     Objreport.PrintToPrinter(1, True, 1, 1000)
+                    Objreport.Close()
+                    Objreport.Dispose()
 
                 Else
                     ' NoePrint is cleared before the slip fields are filled and set back to True
@@ -247,11 +250,11 @@ Partial Public Class Form_Kh_Fish
             Objreport.SetParameterValue("SP", "")
 
             Dim CodeK As String = ""
-            ' The length is tested on the untrimmed text, but the trimmed text is appended. This
+            ' The length is tested on the trimmed text, which is also the text appended. This
             ' gives the same padding rule as the grid path: salmali "5678" and id "12" give
             ' "6780012".
-            If Len(TId.Text) < 4 Then
-                For i = 1 To 4 - Len(TId.Text)
+            If Len(TId.Text.Trim) < 4 Then
+                For i = 1 To 4 - Len(TId.Text.Trim)
                     CodeK &= "0"
                 Next
                 CodeK = Mid(set_data.salmali, 2) & CodeK & TId.Text.Trim
