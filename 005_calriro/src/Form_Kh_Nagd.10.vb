@@ -382,7 +382,7 @@ Partial Public Class Form_Kh_Nagd
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(11).Top = ((Int((CDec((x14 + 1.8))) * 566.82572)) - 170)
 
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Left = (sh1 + (Int((CDec((y14 - 2))) * 566.82572)))
-                cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Top = ((Int((CDec((y14 + 2.4))) * 566.82572)) - 170)
+                cryRpt.ReportDefinition.Sections(0).ReportObjects(12).Top = ((Int((CDec((x14 + 2.4))) * 566.82572)) - 170)
 
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(14).Left = (sh1 + (Int((CDec((y12 - 3))) * 566.82572)))
                 cryRpt.ReportDefinition.Sections(0).ReportObjects(14).Top = ((Int((CDec(x12)) * 566.82572)) - 170)
@@ -458,6 +458,8 @@ Partial Public Class Form_Kh_Nagd
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cryRpt
                 Form_gozaresh.ShowDialog()
+                cryRpt.Close()
+                cryRpt.Dispose()
                 Exit Sub
             End If
 
@@ -469,6 +471,8 @@ Partial Public Class Form_Kh_Nagd
 
             End Try
 
+            cryRpt.Close()
+            cryRpt.Dispose()
             cryRpt = Nothing
         Next
     End Sub
