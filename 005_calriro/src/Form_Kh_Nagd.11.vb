@@ -38,15 +38,19 @@ Partial Public Class Form_Kh_Nagd
             rep.SetParameterValue("mablag_horofi", DateFunction.mablaghorofi(dt_show_print.Rows(0)("mablag_chek").ToString))
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
         Else
             rep.SetParameterValue("mablag_horofi", DateFunction.mablaghorofi(t7.Text))
             Try
-                ' Prints one collated copy of pages 1 to 1000. Any print error is swallowed, so a
-                ' failed print shows no message.
+                ' Prints one collated copy of pages 1 to 1000. Any print error is shown to the
+                ' user in a message.
                 rep.PrintToPrinter(1, True, 1, 1000)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
+        rep.Close()
+        rep.Dispose()
 
 
     End Sub
