@@ -57,6 +57,7 @@ Partial Public Class Form_Kh_Nagd
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                     Form_gozaresh.ShowDialog()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Next
         ElseIf sheklChaphsat = 1 Then
