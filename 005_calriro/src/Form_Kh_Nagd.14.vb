@@ -57,7 +57,9 @@ Partial Public Class Form_Kh_Nagd
             End If
 
         Catch ex As Exception
-
+            DataGridView1.Rows(i).Cells(8).Value = False
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
@@ -105,13 +107,15 @@ Partial Public Class Form_Kh_Nagd
             End If
             Try
 
-                DataGridView1.Rows(i).Cells(42).Value = 1
+
 
 
                 objDbfunctions.FunQry("update daryaft2 set code_g_bank='" & CDec(DataGridView1.Rows(i).Cells(37).Value.ToString) & "', code_k_bank='" & CDec(DataGridView1.Rows(i).Cells(38).Value.ToString) & "',code_m_bank='" & CDec(DataGridView1.Rows(i).Cells(39).Value.ToString) & "',code_t_bank='" & CDec(DataGridView1.Rows(i).Cells(40).Value.ToString) & "' , code_t2_bank='" & CDec(DataGridView1.Rows(i).Cells(41).Value.ToString) & "' where id='" & CDec(DataGridView1.Rows(i).Cells(27).Value.ToString) & "' and  salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
-            Catch ex As Exception
+                DataGridView1.Rows(i).Cells(42).Value = 1
 
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
