@@ -73,7 +73,7 @@ Partial Public Class Form_Kh_Nagd
                 noeprinttaki = 1
             Catch ex As Exception
                 noeprinttaki = 1
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
