@@ -218,9 +218,9 @@ Partial Public Class Form_Kh_Nagd
             If c1.SelectedIndex = 2 Then
                 If r1.Checked = True Then
 
-                    str_show = " and (code='" & t1.Text.Replace("'", "''") & "' or code='0') and (noe_nomayesh<>'3' or noe_nomayesh='1')and date_chek<='" & date_roze & "' "
+                    str_show = " and (code='" & t1.Text.Replace("'", "''") & "' or code='0') and (noe_nomayesh='1')and date_chek<='" & date_roze & "' "
                 Else
-                    str_show = " and (code='" & t1.Text.Replace("'", "''") & "' or code='0') and (noe_nomayesh<>'3' or noe_nomayesh='2')"
+                    str_show = " and (code='" & t1.Text.Replace("'", "''") & "' or code='0') and (noe_nomayesh='2')"
 
 
                 End If
@@ -308,10 +308,11 @@ Partial Public Class Form_Kh_Nagd
             End If
             If DataGridView1.Rows.Count() > 0 Then
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                    If Val(DataGridView1.Rows(i).Cells(10).Value.ToString) = 0 Then
+                    If DataGridView1.Rows(i).IsNewRow Then Continue For
+                    If Val(Convert.ToString(DataGridView1.Rows(i).Cells(10).Value)) = 0 Then
                         DataGridView1.Rows(i).Cells(10).Value = ""
                     End If
-                    If Val(DataGridView1.Rows(i).Cells(12).Value.ToString) = 0 Then
+                    If Val(Convert.ToString(DataGridView1.Rows(i).Cells(12).Value)) = 0 Then
                         DataGridView1.Rows(i).Cells(12).Value = ""
                     End If
 
@@ -320,7 +321,7 @@ Partial Public Class Form_Kh_Nagd
 
 
 
-                    If Trim(DataGridView1.Rows(i).Cells(6).Value.ToString) = "" Then
+                    If Trim(Convert.ToString(DataGridView1.Rows(i).Cells(6).Value)) = "" Then
                         DataGridView1.Rows(i).Cells(6).Value = Trim(t4.Text)
                         DataGridView1.Rows(i).Cells(7).Value = Trim(t5.Text)
                         DataGridView1.Rows(i).Cells(37).Value = code_gb
