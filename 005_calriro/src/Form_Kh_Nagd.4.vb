@@ -2,6 +2,7 @@ Option Compare Text
 Imports System.Data.SqlClient
 Partial Public Class Form_Kh_Nagd
     Inherits System.Windows.Forms.Form
+    Private flagCodeLocked As String = ""
 
     Private Sub insert()
         Dim dt As New DataTable
@@ -47,6 +48,7 @@ Partial Public Class Form_Kh_Nagd
                 End If
                 c1.SelectedIndex = 0
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
@@ -145,6 +147,20 @@ Partial Public Class Form_Kh_Nagd
         End If
     End Sub
     Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
+        If flagCodeLocked <> "" AndAlso Trim(t1.Text) <> flagCodeLocked Then
+            Dim unlock As New SqlCommand("delete from FrmFlag where FrmName=@FrmName and CodeKarbar=@CodeKarbar and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
+            unlock.Parameters.AddWithValue("@FrmName", Me.Name.Trim)
+            unlock.Parameters.AddWithValue("@CodeKarbar", set_data.code)
+            unlock.Parameters.AddWithValue("@code", flagCodeLocked)
+            unlock.Parameters.AddWithValue("@salmali", set_data.id_salmali)
+            unlock.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+            unlock.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+            unlock.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+            unlock.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+            unlock.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+            unlock.ExecuteNonQuery()
+            flagCodeLocked = ""
+        End If
         If Trim(t1.Text) <> Trim(TextBox22.Text) Then
             objDbfunctions.FunQry(" update nagde_vagozari_daryafty1 set flag='0' where code='" & Replace(TextBox22.Text, "'", "''") & "' and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry(" delete from   nagde_vagozari_daryafty1 where code=" & Val(TextBox22.Text) & " and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and code not in (select code from   nagde_vagozari_daryafty2 where code=" & Val(TextBox22.Text) & " and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ) ", ClsFunction.DataType.DataTable)
@@ -158,6 +174,7 @@ Partial Public Class Form_Kh_Nagd
         Else
             If Val(t1.Text) > 0 Then
                 objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & set_data.code & "','" & Me.Name.Trim & "','" & Replace(t1.Text.Trim, "'", "''") & "','" & set_data.id_salmali & "','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
+                flagCodeLocked = Trim(t1.Text)
             End If
             dt = objDbfunctions.FunQry(" SELECT     code, date, code_s, nagde, code_gb, code_kb, code_mb, code_tb, code_t2b, sharh, sabt, flag, code_hb, name_hb, sal,mah  FROM        nagde_vagozari_daryafty1_show where code='" & Val(t1.Text) & "' and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
