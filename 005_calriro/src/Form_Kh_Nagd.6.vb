@@ -247,8 +247,8 @@ Partial Public Class Form_Kh_Nagd
     ''' no error is raised.
     ''' </summary>
     Public Sub sabt1()
-        ' Any failure, including a bad connection or a value the column cannot take, is swallowed,
-        ' and the caller gets no sign that the save failed.
+        ' Any failure, including a bad connection or a value the column cannot take, is shown to
+        ' the user.
         Try
 
             Dim cmd As New SqlClient.SqlCommand
@@ -288,7 +288,7 @@ Partial Public Class Form_Kh_Nagd
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
