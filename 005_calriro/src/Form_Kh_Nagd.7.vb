@@ -72,7 +72,7 @@ Partial Public Class Form_Kh_Nagd
                             sqlcom.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(R).Cells(19).Value.ToString))
                             ' The level flag updates run only after the insert succeeds. An
                             ' exception from the insert or an update skips the remaining updates
-                            ' for this side and is discarded, and the function still returns True.
+                            ' for this side, is shown, and the function returns False.
                             Try
 
                                 sqlcom.ExecuteNonQuery()
@@ -92,6 +92,8 @@ Partial Public Class Form_Kh_Nagd
                                     objDbfunctions.FunQry(" update tafsili_hasab2 set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(R).Cells(14).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(R).Cells(13).Value.ToString()) & "'and code_m='" & Val(DataGridView1.Rows(R).Cells(15).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(R).Cells(16).Value.ToString) & "' and code_t2='" & Val(DataGridView1.Rows(R).Cells(17).Value.ToString) & "'and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                                 End If
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Function
                             End Try
 
                         Else
@@ -145,7 +147,7 @@ Partial Public Class Form_Kh_Nagd
                             sqlcom.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                             sqlcom.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(R).Cells(26).Value.ToString))
                             ' As on the first side, a failed insert skips this side's level flag
-                            ' updates without stopping the loop or changing the result.
+                            ' updates, is shown, and stops validation with a False result.
                             Try
                                 sqlcom.ExecuteNonQuery()
                                 ' The same three mutually exclusive level cases, read from cells
@@ -160,6 +162,8 @@ Partial Public Class Form_Kh_Nagd
                                     objDbfunctions.FunQry(" update tafsili_hasab2 set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(R).Cells(21).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(R).Cells(20).Value.ToString()) & "'and code_m='" & Val(DataGridView1.Rows(R).Cells(22).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(R).Cells(23).Value.ToString) & "' and code_t2='" & Val(DataGridView1.Rows(R).Cells(24).Value.ToString) & "'and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                                 End If
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Function
                             End Try
 
                         Else
