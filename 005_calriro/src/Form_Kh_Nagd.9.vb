@@ -121,8 +121,11 @@ Partial Public Class Form_Kh_Nagd
             Try
                 myRpt.PrintToPrinter(1, True, 1, 1000)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
+            myRpt.Close()
+            myRpt.Dispose()
             myRpt = Nothing
         Next
 
