@@ -25,9 +25,9 @@ Partial Public Class Form_Kh_Nagd_Filter
         If Trim(t21.Text) <> "" And Trim(t22.Text) <> "" Then shart = shart & " and (code_d between '" & Replace(t21.Text, "'", "''") & "' and '" & Replace(t22.Text, "'", "''") & "') "
 
         If Trim(t3.Text) <> "" And Trim(t4.Text) <> "" Then shart = shart & " and (sh_chek between '" & Replace(t3.Text, "'", "''") & "' and '" & Replace(t4.Text, "'", "''") & "') "
-        ' Commas are stripped as thousands separators, so "1,250,000" becomes 1250000. Both boxes
-        ' must hold text that CDec can convert. A zero in either box drops the amount filter.
-        If CDec(Replace(t5.Text, ",", "")) > 0 And CDec(Replace(t6.Text, ",", "")) > 0 Then shart = shart & " and (mablag_chek between '" & CDec(Replace(t5.Text, ",", "")) & "' and '" & CDec(Replace(t6.Text, ",", "")) & "') "
+        ' Commas are stripped as thousands separators, so "1,250,000" becomes 1250000. A box that
+        ' is empty, not a number or zero drops the amount filter.
+        If IsNumeric(Replace(t5.Text, ",", "")) AndAlso IsNumeric(Replace(t6.Text, ",", "")) AndAlso CDec(Replace(t5.Text, ",", "")) > 0 AndAlso CDec(Replace(t6.Text, ",", "")) > 0 Then shart = shart & " and (mablag_chek between '" & CDec(Replace(t5.Text, ",", "")) & "' and '" & CDec(Replace(t6.Text, ",", "")) & "') "
 
         ' The N'...' prefix keeps the literal Unicode. Only an exact match is added, and a blank
         ' box adds nothing.
