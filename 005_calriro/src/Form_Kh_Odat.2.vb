@@ -285,7 +285,7 @@ Partial Public Class Form_Kh_Odat
     End Function
 
     Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.KeyCode Then
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             t2.Focus()
         End If
     End Sub
@@ -306,7 +306,7 @@ Partial Public Class Form_Kh_Odat
 
     Private Sub t4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t4.KeyDown
         If e.KeyCode = Keys.Up Then
-            t4.Focus()
+            t2.Focus()
         End If
         ' Enter also runs the check below, which moves focus again, so the last focus call made
         ' decides where the caret ends up.
