@@ -276,14 +276,14 @@ Partial Public Class Form_Kh_Odat
             cmd1.Connection = ClsFunction.setcon()
 
             ' code is compared with Val(t1.Text), so "0012" updates the row whose code is '12'.
-            ' Errors are swallowed, so a failed update shows no message.
+            ' Errors are shown to the user.
             cmd1.CommandText = "update  odat_chek_dayafti1 set date=@date,sharh=@sharh,odat=@odat where code='" & Val(t1.Text) & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
             cmd1.Parameters.AddWithValue("@date", t2.Text)
             cmd1.Parameters.AddWithValue("@sharh", t4.Text)
             cmd1.Parameters.AddWithValue("@odat", r1.Checked)
             cmd1.ExecuteNonQuery()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
