@@ -13,9 +13,9 @@ Partial Public Class Form_Kh_Odat
 
     ''' <summary>
     ''' Checks the entry before saving and links each ticked row's two accounts to their sub-groups
-    ''' for the current fiscal year and branch. It returns False only when the date check fails or
-    ''' no cheque is chosen. Errors from the lookups and updates outside the Try blocks propagate to
-    ''' the caller.
+    ''' for the current fiscal year and branch. It returns False when the date check fails, when
+    ''' no cheque is chosen or when a link insert fails (its error is shown). Errors from the
+    ''' lookups and updates outside the Try blocks propagate to the caller.
     ''' </summary>
     Private Function sabt_ereor() As Boolean
         ' An early Exit Function returns the default Boolean, False. A is set to True only after
@@ -91,9 +91,8 @@ Partial Public Class Form_Kh_Odat
                             objcommand.Parameters.AddWithValue("@code_da", code_da)
                             objcommand.Parameters.AddWithValue("@code_dy", code_dy)
                             objcommand.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(n).Cells(30).Value.ToString))
-                            ' A failed insert is swallowed here. The ledger flag updates below are
-                            ' then skipped, the loop goes on to the next step, and the function
-                            ' still returns True.
+                            ' A failed insert is shown, skips the ledger flag updates below and the
+                            ' function returns False.
                             Try
 
 
@@ -134,6 +133,8 @@ Partial Public Class Form_Kh_Odat
 
 
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Return False
                             End Try
 
                         Else
@@ -225,8 +226,8 @@ Partial Public Class Form_Kh_Odat
                             objcommand.Parameters.AddWithValue("@code_da", code_da)
                             objcommand.Parameters.AddWithValue("@code_dy", code_dy)
                             objcommand.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(n).Cells(37).Value.ToString))
-                            ' As with the first account, a failed insert is ignored and its ledger
-                            ' flags are not set.
+                            ' As with the first account, a failed insert makes the function return
+                            ' False and its ledger flags are not set.
                             Try
                                 objcommand.ExecuteNonQuery()
 
@@ -260,6 +261,8 @@ Partial Public Class Form_Kh_Odat
 
 
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Return False
                             End Try
 
                         Else
@@ -314,8 +317,7 @@ Partial Public Class Form_Kh_Odat
             '-------------------------checking
         End If
 
-        ' All ticked rows have been processed. Rows whose insert failed still count toward this
-        ' result.
+        ' All ticked rows have been processed and every link insert succeeded.
         A = True
         Return A
 
