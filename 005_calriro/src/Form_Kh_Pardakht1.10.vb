@@ -123,7 +123,7 @@ Partial Public Class Form_Kh_Pardakht1
         seting(r1)
         chap_samat = False
         Dim rrr As Integer
-        Dim mablagh_bishtarin_chek As Integer
+        Dim mablagh_bishtarin_chek As Double
         Dim sat_bishtarin_chek As Integer
         Dim sat As Integer
         Dim tedad_chap As Integer
@@ -137,13 +137,13 @@ Partial Public Class Form_Kh_Pardakht1
 
             ' A page is shortened when fewer rows remain. With 10 rows, start 7 gives 10 - 7 + 1 =
             ' 4 slots, which are grid rows 6 to 9, and slots 5 to 11 get placeholders.
-            If (DataGridView1.Rows.Count - 1 - start) < 11 Then
+            If (DataGridView1.Rows.Count - start + 1) < 11 Then
                 tedad_chap = DataGridView1.Rows.Count - start + 1
             End If
 
             For rrr = 0 To tedad_chap - 1
                 If Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString) > mablagh_bishtarin_chek Then
-                    mablagh_bishtarin_chek = CInt(Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString))
+                    mablagh_bishtarin_chek = Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString)
                     sat_bishtarin_chek = rrr
                 End If
 
