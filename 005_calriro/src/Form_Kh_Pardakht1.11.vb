@@ -362,8 +362,14 @@ Partial Public Class Form_Kh_Pardakht1
             For i As Integer = 0 To tab.Rows.Count - 1
                 ' Detail rows are matched by the old code_d taken from tab and limited to the
                 ' current noepay type. The header row with the same old code is updated next.
-                objDbfunctions.FunQry("update pardakht2 set  code_d='" & (i + 1 + 130).ToString & "' where code_d='" & Trim(tab.Rows(i)(0).ToString) & "' and  noe='" & noepay & "'  and salmali='2'", ClsFunction.DataType.DataTable)
-                objDbfunctions.FunQry("update pardakht1 set  code_d='" & (i + 1 + 130).ToString & "' where code_d='" & Trim(tab.Rows(i)(0).ToString) & "' and salmali='2' ", ClsFunction.DataType.DataTable)
+                ' A temporary negative code is set first so that no old code can clash with a new
+                ' number; the second loop sets the final codes.
+                objDbfunctions.FunQry("update pardakht2 set  code_d='-" & (i + 1 + 130).ToString & "' where code_d='" & Trim(tab.Rows(i)(0).ToString) & "' and  noe='" & noepay & "'  and salmali='2'", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update pardakht1 set  code_d='-" & (i + 1 + 130).ToString & "' where code_d='" & Trim(tab.Rows(i)(0).ToString) & "' and salmali='2' ", ClsFunction.DataType.DataTable)
+            Next
+            For i As Integer = 0 To tab.Rows.Count - 1
+                objDbfunctions.FunQry("update pardakht2 set  code_d='" & (i + 1 + 130).ToString & "' where code_d='-" & (i + 1 + 130).ToString & "' and  noe='" & noepay & "'  and salmali='2'", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update pardakht1 set  code_d='" & (i + 1 + 130).ToString & "' where code_d='-" & (i + 1 + 130).ToString & "' and salmali='2' ", ClsFunction.DataType.DataTable)
             Next
         End If
 
