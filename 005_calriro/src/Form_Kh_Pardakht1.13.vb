@@ -283,12 +283,20 @@ Partial Public Class Form_Kh_Pardakht1
                         Dim cmd1 As New SqlCommand()
                         cmd1.Connection = setcon()
                         With cmd1
-                            ' This update matches only code_d, salmali and r. Every row of the
-                            ' document for that year moves, whatever its code_a to code_dy values.
-                            .CommandText = " update pardakht2 set r=@r  where code_d=@code_d and salmali=@salmali and r=@r_old"
+                            ' Each shift is limited to the same code_a, code_sh, code_b, code_da,
+                            ' code_dy, code_d and salmali that the deletes use.
+                            .CommandText = " update pardakht2 set r=@r  where code_d=@code_d " & _
+                             " and code_a=@code_a " & _
+                           " and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy " & _
+                          "  and salmali=@salmali and r=@r_old"
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@r", i - 1)
                             .Parameters.AddWithValue("@code_d", t1.Text)
+                            .Parameters.AddWithValue("@code_a", code_a)
+                            .Parameters.AddWithValue("@code_sh", code_sh)
+                            .Parameters.AddWithValue("@code_b", code_b)
+                            .Parameters.AddWithValue("@code_da", code_da)
+                            .Parameters.AddWithValue("@code_dy", code_dy)
                             .Parameters.AddWithValue("@salmali", id_salmali)
                             .Parameters.AddWithValue("@r_old", i)
                             .ExecuteNonQuery()
@@ -298,12 +306,19 @@ Partial Public Class Form_Kh_Pardakht1
                         cmd2.Connection = setcon()
                         With cmd2
                             .CommandText = "update  pardakht2tarikhtagir set r_d =@r_d_new where salmali =@salmali" & _
-                                              " and code_d =@code_d and r_d =@r_d_old    "
+                                              " and code_d =@code_d and r_d =@r_d_old    " & _
+                                               "  and code_a=@code_a " & _
+                                            " and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@r_d_new", (i - 1).ToString())
                             .Parameters.AddWithValue("@salmali", Val(id_salmali))
                             .Parameters.AddWithValue("@code_d", Trim(t1.Text))
                             .Parameters.AddWithValue("@r_d_old", i.ToString())
+                            .Parameters.AddWithValue("@code_a", code_a)
+                            .Parameters.AddWithValue("@code_sh", code_sh)
+                            .Parameters.AddWithValue("@code_b", code_b)
+                            .Parameters.AddWithValue("@code_da", code_da)
+                            .Parameters.AddWithValue("@code_dy", code_dy)
                             .ExecuteNonQuery()
                         End With
                     Next
