@@ -43,7 +43,10 @@ Partial Public Class Form_Kh_Pardakht1
 Val(DataGridView1.CurrentRow.Cells(22).Value.ToString) > 0 And
 Val(DataGridView1.CurrentRow.Cells(23).Value.ToString) > 0 And
 Val(DataGridView1.CurrentRow.Cells(24).Value.ToString) = 0) Then
-                If Form_Daftare_Moen.Visible = False Then Form_Daftare_Moen.ShowDialog()
+                If Form_Daftare_Moen.Visible = False Then
+                    Form_Daftare_Moen.ShowDialog()
+                    Form_Daftare_Moen.Dispose()
+                End If
             End If
 
         End If
@@ -55,7 +58,10 @@ Val(DataGridView1.CurrentRow.Cells(24).Value.ToString) = 0) Then
         Noe = 1
         ' Zero, the default, opens nothing.
         If code_gv_daramad > 0 Then
-            If Form_Daftare_Vabaste1.Visible = False Then Form_Daftare_Vabaste1.ShowDialog()
+            If Form_Daftare_Vabaste1.Visible = False Then
+                Form_Daftare_Vabaste1.ShowDialog()
+                Form_Daftare_Vabaste1.Dispose()
+            End If
         End If
     End Sub
 
@@ -154,7 +160,7 @@ Val(DataGridView1.CurrentRow.Cells(24).Value.ToString) = 0) Then
                 ' The lookup is limited to the current fiscal year and the code_a to code_dy keys.
                 tbl = objDbfunctions.FunQry(" select name_m from code_hasab where code_h='" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString).Replace("'", "''") & "' and salmali=" & id_salmali.ToString & " and code_a='" & code_a & "'  " &
  "and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-                ' With no match, TextBox2 keeps whatever it already held.
+                ' With no match, TextBox2 stays empty on the fresh instance.
                 If tbl.Rows.Count > 0 Then Form_Morore_Daste_Cheka.TextBox2.Text = Trim(tbl.Rows(0)(0).ToString)
 
                 ' Every row value here goes through Val, so only numbers reach the SQL text. Rows
@@ -193,9 +199,10 @@ Val(DataGridView1.CurrentRow.Cells(24).Value.ToString) = 0) Then
             Form_Morore_Daste_Cheka.TextBox1.Text = ""
             Form_Morore_Daste_Cheka.TextBox2.Text = ""
         End Try
-        ' Shown whether or not filling worked. It is not disposed, so the values set above stay on
-        ' the default instance.
+        ' Shown whether or not filling worked. It is disposed after closing, so the next open starts
+        ' from a fresh default instance.
         Form_Morore_Daste_Cheka.ShowDialog()
+        Form_Morore_Daste_Cheka.Dispose()
     End Sub
 
     Private Sub تغییراتتاریختوافقشدهToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles تغییراتتاریختوافقشدهToolStripMenuItem.Click
