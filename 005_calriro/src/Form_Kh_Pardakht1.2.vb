@@ -49,7 +49,7 @@ Partial Public Class Form_Kh_Pardakht1
                         Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(Me.DataGridView1.CurrentCell.RowIndex).Cells(34)
                     End If
                     ' Leaving column 12 jumps past the middle columns to column 34.
-                    If (Me.i = 0 Or Me.DataGridView1.CurrentCell.RowIndex = 0) And Me.DataGridView1.CurrentCell.ColumnIndex + 1 = 13 Then
+                    If (Me.i = 0 Or Me.DataGridView1.CurrentCell.RowIndex = 0) And i + 1 = 13 Then
                         Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(Me.DataGridView1.CurrentCell.RowIndex).Cells(34)
                         Me.DataGridView1.HorizontalScrollingOffset = 1000
                     End If
@@ -323,6 +323,7 @@ Partial Public Class Form_Kh_Pardakht1
                 PrintToolStripButton.Enabled = False
                 ToolStripButton4.Enabled = False
             End If
+            Me.DataGridView1.ReadOnly = False
             Me.DataGridView3.ReadOnly = False
             Me.t2.Enabled = True
             Me.ch1.Enabled = True
