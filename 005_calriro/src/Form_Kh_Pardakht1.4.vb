@@ -37,10 +37,6 @@ Partial Public Class Form_Kh_Pardakht1
         dtrow1 = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and CodeKarbar <>" & code & " and code =" & Val(t1.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
         If (dtrow1.Rows.Count > 0) Then
         Else
-            ' Only positive numbers are locked. Val returns 0 for empty or non-numeric text, so
-            ' such input never creates a FrmFlag row.
-            If (Val(t1.Text) > 0) Then objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code & "','" & Me.Name.Trim & "','" & t1.Text.Trim.Replace("'", "''") & "','" & id_salmali & "','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", DataType.DataTable)
-
             ' code_d is matched on Val(t1.Text), so text such as "12x" looks up voucher 12.
             dtrow1 = objDbfunctions.FunQry(" SELECT     date, sharh, sanad, falag, nagde, code_g_daryaftkonande, code_k_daryaftkonande, code_m_daryaftkonande, code_t_daryaftkonande,   code_t2_daryaftkonande, code_gv_daryaftkonande, code_zv_daryaftkonande, code_h_daryaftkonande, name_daryaftkonande,  code_h_zv_daryaftkonande, name_zv_daryaftkonande, code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad, code_t2_daramad,  code_gv_daramad, code_zv_daramad, code_h_daramad, name_daramad, code_h_zv_daramad, name_zv_daramad, mablag_nagd, sh_phish, shomare_parvand1 , shomarePlak, date_fish, kolbadahi, tasgit, sh_phish1, date_fish1, sh_phish2, date_fish2, sh_phish3, date_fish3, babat  FROM        pardakht1_show where code_d='" & Val(t1.Text) & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
             If (dtrow1.Rows.Count > 0) Then
@@ -89,6 +85,9 @@ Partial Public Class Form_Kh_Pardakht1
                 ' Setting TextBox22 marks the voucher as loaded. The cheque-sum check below and
                 ' the release step on the next change both depend on it.
                 TextBox22.Text = t1.Text
+                ' Only positive numbers are locked. Val returns 0 for empty or non-numeric text, so
+                ' such input never creates a FrmFlag row.
+                If (Val(t1.Text) > 0) Then objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code & "','" & Me.Name.Trim & "','" & t1.Text.Trim.Replace("'", "''") & "','" & id_salmali & "','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", DataType.DataTable)
                 ' falag='1' marks the voucher as open. It goes back to '0' when another number is
                 ' entered.
                 objDbfunctions.FunQry(" update pardakht1 set falag='1' where code_d='" & TextBox22.Text.Replace("'", "''") & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
