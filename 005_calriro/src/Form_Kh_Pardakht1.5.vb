@@ -116,11 +116,11 @@ Partial Public Class Form_Kh_Pardakht1
                 command.Parameters.AddWithValue("@sh_chek", CStr(Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)))
 
                 Try
-                    ' If this release throws, the error is ignored and the issue step below still
-                    ' runs.
+                    ' If this release throws, nothing is issued and 0 is returned.
                     If set_data.con.State = ConnectionState.Closed Then set_data.con.Open()
                     command.ExecuteNonQuery()
                 Catch ex As Exception
+                    Return 0
                 End Try
                 Dim comand As New SqlCommand ' command Class
                 comand.Connection = ClsFunction.setcon()
@@ -162,6 +162,7 @@ Partial Public Class Form_Kh_Pardakht1
 
                     End If
                 Catch ex As Exception
+                    i = 0
                 End Try
             Catch EX As Exception
 
