@@ -25,7 +25,7 @@ Partial Public Class Form_Kh_Pardakht1
             cmd.ExecuteNonQuery()
 
         Catch err1 As Exception
-
+            Pmsgbox.ShowMessage(1, err1.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -175,13 +175,13 @@ Partial Public Class Form_Kh_Pardakht1
 
 
                     Catch err1 As Exception
-
+                        Pmsgbox.ShowMessage(1, err1.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
 
                 End If
             End If
         Catch err As Exception
-
+            Pmsgbox.ShowMessage(1, err.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
@@ -226,7 +226,7 @@ Partial Public Class Form_Kh_Pardakht1
 
             End If
         Catch err As Exception
-
+            Pmsgbox.ShowMessage(1, err.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
