@@ -311,24 +311,34 @@ Partial Public Class Form_Kh_Pardakht1
 
                         Dim cmd2 As New SqlClient.SqlCommand
                         cmd2.Connection = ClsFunction.setcon()
-                        cmd2.CommandText = " update pardakht2 set r=@r  where code_d=@code_d and  noe=@noe and salmali=@salmali and r=@r_old"
+                        cmd2.CommandText = " update pardakht2 set r=@r  where code_d=@code_d  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and  noe=@noe and salmali=@salmali and r=@r_old"
                         cmd2.CommandType = CommandType.Text
                         cmd2.Parameters.AddWithValue("@r", i - 1)
                         cmd2.Parameters.AddWithValue("@code_d", t1.Text)
                         cmd2.Parameters.AddWithValue("@noe", noepay)
                         cmd2.Parameters.AddWithValue("@salmali", id_salmali)
                         cmd2.Parameters.AddWithValue("@r_old", i)
+                        cmd2.Parameters.AddWithValue("@code_a", code_a)
+                        cmd2.Parameters.AddWithValue("@code_sh", code_sh)
+                        cmd2.Parameters.AddWithValue("@code_b", code_b)
+                        cmd2.Parameters.AddWithValue("@code_da", code_da)
+                        cmd2.Parameters.AddWithValue("@code_dy", code_dy)
 
                         cmd2.ExecuteNonQuery()
                         Dim cmd3 As New SqlClient.SqlCommand
                         cmd3.Connection = ClsFunction.setcon()
-                        cmd3.CommandText = "update  pardakht2tarikhtagir set r_d =@r_d_new where salmali =@salmali and code_d =@code_d and  noe=@noe  and r_d =@r_d_old    "
+                        cmd3.CommandText = "update  pardakht2tarikhtagir set r_d =@r_d_new where salmali =@salmali and code_d =@code_d and  noe=@noe  and r_d =@r_d_old   and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy    "
                         cmd3.CommandType = CommandType.Text
                         cmd3.Parameters.AddWithValue("@r_d_new", CStr(i - 1))
                         cmd3.Parameters.AddWithValue("@salmali", Val(id_salmali))
                         cmd3.Parameters.AddWithValue("@code_d", Trim(t1.Text))
                         cmd3.Parameters.AddWithValue("@noe", CStr(noepay))
                         cmd3.Parameters.AddWithValue("@r_d_old", CStr(i))
+                        cmd3.Parameters.AddWithValue("@code_a", CStr(code_a))
+                        cmd3.Parameters.AddWithValue("@code_sh", CStr(code_sh))
+                        cmd3.Parameters.AddWithValue("@code_b", CStr(code_b))
+                        cmd3.Parameters.AddWithValue("@code_da", CStr(code_da))
+                        cmd3.Parameters.AddWithValue("@code_dy", CStr(code_dy))
                         cmd3.ExecuteNonQuery()
                     Next i
 
