@@ -50,7 +50,8 @@ Partial Public Class Form_Kh_Pardakht1
             Try
                 insert()
             Catch ex As Exception
-
+                PmsgBox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
@@ -136,6 +137,8 @@ Partial Public Class Form_Kh_Pardakht1
                 Try
                     SDA.Fill(dbDataSet, "sanad1")
                 Catch ex As Exception
+                    PmsgBox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
 
@@ -198,7 +201,8 @@ Partial Public Class Form_Kh_Pardakht1
 
                                 Comm10.ExecuteNonQuery()
                             Catch ex As Exception
-
+                                PmsgBox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Sub
                             End Try
 
                             ' Clearing t4 makes Val(t4) 0, so ButtonX6 no longer opens the removed
@@ -222,7 +226,7 @@ Partial Public Class Form_Kh_Pardakht1
 
             End If
         Catch ex As Exception
-
+            PmsgBox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
