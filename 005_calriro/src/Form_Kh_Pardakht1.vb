@@ -26,7 +26,7 @@ Partial Public Class Form_Kh_Pardakht1
             If Val(Me.DataGridView1.CurrentRow.Cells(3).Value.ToString) = 0 Then
                 Pmsgbox.ShowMessage(1, "لطفا مبلغ چک را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 m = Me.DataGridView1.CurrentCell.RowIndex
-                k = 2
+                k = 3
                 Exit Sub
             End If
             If chek_in_sandog(Me.DataGridView1.CurrentCell.RowIndex, 0) = False Then
@@ -166,7 +166,11 @@ Partial Public Class Form_Kh_Pardakht1
 
             End If
         Catch ex As Exception
-
+            Me.ListBox1.Text = ""
+            Me.ListBox2.Text = ""
+            Me.ListBox3.Text = ""
+            Me.ListBox4.Text = ""
+            Me.ListBox5.Text = ""
         End Try
     End Sub
 
