@@ -43,6 +43,7 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
 
                 c1.SelectedIndex = 0
             Catch ex As Exception
+                ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -125,6 +126,7 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
         Else
             If Val(t1.Text) > 0 Then
                 objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code & "','" & Me.Name.Trim & "','" & Replace(t1.Text.Trim, "'", "''") & "','" & id_salmali & "','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", DataType.DataTable)
+                TextBox22.Text = t1.Text
             End If
 
             dt = objDbfunctions.FunQry(" SELECT     code, date, code_s, vosol, sharh, sabt, flag   FROM        PardakhtAmaliyat1 where code='" & Val(t1.Text) & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", DataType.DataTable)
