@@ -359,7 +359,10 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
     End Sub
 
 
+    Private sabt1_failed As Boolean
+
     Public Sub sabt1()
+        sabt1_failed = False
         Try
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = ClsFunction.setcon()
@@ -384,7 +387,9 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
             End If
             cmd.ExecuteNonQuery()
 
-        Catch
+        Catch ex As Exception
+            sabt1_failed = True
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
@@ -435,6 +440,9 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
         c1.SelectedIndex = 1
         db_show()
         sabt1()
+        If sabt1_failed Then
+            Exit Sub
+        End If
 
 
         ' The voucher dialog opens only after sabt1 has written the date, description and outcome.
