@@ -91,7 +91,7 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 e1:
@@ -126,7 +126,7 @@ e1:
             If DataGridView1.CurrentRow.Cells(6).Value = True Then
                 Try
                     If chek_in_sandog(DataGridView1.CurrentCell.RowIndex, 1) = False Then
-                        DataGridView1.CurrentRow.Cells(6).Value = True
+                        DataGridView1.CurrentRow.Cells(6).Value = False
                         Exit Sub
                     End If
                 Catch ex As Exception
@@ -163,7 +163,8 @@ e1:
                     End If
 
                 Catch exq As Exception
-
+                    DataGridView1.CurrentRow.Cells(6).Value = False
+                    Pmsgbox.ShowMessage(1, exq.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
 
 
