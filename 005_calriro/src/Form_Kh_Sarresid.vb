@@ -56,13 +56,13 @@ Public Class Form_Kh_Sarresid
 
             d = Val(dtab1.Rows(0)(0).ToString)
 
-            ' Relies on the culture's date text being in yyyy/MM/dd form, since characters 9-10
-            ' are read as the day of month.
-            dat1 = Mid(DateAdd(DateInterval.Day, d, Now), 1, 10)
-            dat2 = Mid(DateAdd(DateInterval.Day, d, Now), 9, 2)
+            ' The date text is built in yyyy/MM/dd form regardless of the machine culture.
+            Dim due As Date = DateAdd(DateInterval.Day, d, Now)
+            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
 
-            ' Year and Month parse dat1 back from text, so they follow the same culture format.
-            dat3 = MiladiToShamsi.tabdil(Year(dat1), Month(dat1), Val(dat2))
+            ' Year, month and day are the date's own (Gregorian) parts, not read back from text.
+            dat3 = MiladiToShamsi.tabdil(due.Year, due.Month, due.Day)
 
 
             If Val(dtab1.Rows(0)(0).ToString) > 0 Then
@@ -100,7 +100,7 @@ Public Class Form_Kh_Sarresid
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
