@@ -60,13 +60,13 @@ Partial Public Class Form_Kh_Takhsis1
     End Sub
 
     Private Sub t1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.Leave
-        If Trim(t1.Text) <> "" Then
-            insert()
-        End If
         If Not test_shabake() Then
             Pmsgbox.ShowMessage(1, " کد شماره " + t1.Text + " توسط کاربر " + namekarbar + " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
             Exit Sub
+        End If
+        If Trim(t1.Text) <> "" Then
+            insert()
         End If
     End Sub
 
@@ -146,6 +146,7 @@ Partial Public Class Form_Kh_Takhsis1
                 TextBox22.Text = t1.Text
                 objDbfunctions.FunQry(" update Takhsis1 set falag='1' where code_d='" & TextBox22.Text.Replace("'", "''") & "' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
@@ -187,6 +188,7 @@ Partial Public Class Form_Kh_Takhsis1
                     k = 1
 
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End If
 
