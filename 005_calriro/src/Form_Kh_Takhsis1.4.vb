@@ -340,9 +340,9 @@ Partial Public Class Form_Kh_Takhsis1
         ' F1 on column 2 opens the dependent account lookup only when the column 1 code contains
         ' one of these two values. The lookup is filtered by the numeric values in columns 8 to
         ' 12.
-        If e.KeyCode = Keys.F1 And Val(t4.Text) = 0 And
+        If e.KeyCode = Keys.F1 AndAlso Val(t4.Text) = 0 AndAlso
                 DataGridView1.CurrentCell.ColumnIndex = 2 _
-                And (InStr(DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim, "607002") > 0 Or InStr(DataGridView1.CurrentRow.Cells(1).Value.ToString.Trim, "608002") > 0) Then
+                AndAlso (InStr(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value).Trim, "607002") > 0 Or InStr(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value).Trim, "608002") > 0) Then
             ' noe is set on the shared form instance before ShowDialog and reset to 0 afterwards,
             ' so later openings elsewhere do not inherit mode 2000.
             Form_entakhab_hasab_vabasteMarkazHazine3.noe = 2000
