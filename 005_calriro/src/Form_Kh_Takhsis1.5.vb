@@ -161,8 +161,11 @@ Partial Public Class Form_Kh_Takhsis1
         If Trim(t1.Text) <> "" Then
             If Val(t4.Text) = 0 Then
                 If DataGridView1.Rows.Count > 0 Then
-                    Dim selectedCount As Integer = DataGridView1.Rows.Count
-                    Dim SelectRowMove As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                    Dim selectedCount As Integer = 0
+                    For Each gridRow As DataGridViewRow In DataGridView1.Rows
+                        selectedCount = Math.Max(selectedCount, CInt(Val(Convert.ToString(gridRow.Cells(7).Value))))
+                    Next
+                    Dim SelectRowMove As Integer = CInt(Val(DataGridView1.CurrentRow.Cells(7).Value.ToString))
                     ' Renumber from the last row down to the selected one so no shifted r collides
                     ' with one not yet moved. With 5 rows and row 3 selected: r 5→6, 4→5, 3→4,
                     ' which frees r=3. Going upward, 3→4 would clash with the existing 4, and the
