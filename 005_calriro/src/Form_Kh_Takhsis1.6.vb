@@ -45,7 +45,7 @@ Partial Public Class Form_Kh_Takhsis1
             Form_sabt_sanada.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -67,6 +67,7 @@ Partial Public Class Form_Kh_Takhsis1
             Exit Sub
         End If
 
+        Dim trn As SqlClient.SqlTransaction = Nothing
         Try
             If Trim(t4.Text) <> "" Then
 
@@ -81,6 +82,8 @@ Partial Public Class Form_Kh_Takhsis1
                 Try
                     da.Fill(ds, "sanad1")
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 If ds.Tables("sanad1").Rows.Count > 0 Then
@@ -107,21 +110,22 @@ Partial Public Class Form_Kh_Takhsis1
 
                         Dim cmd As New SqlClient.SqlCommand
                         cmd.Connection = setcon()
+                        trn = cmd.Connection.BeginTransaction()
+                        cmd.Transaction = trn
                         cmd.CommandText = " delete from  sanad2  where code_s=" & Val(t4.Text) & " and  sh_atf=@sh_atf and  " & toPersianSQL(" noe_atf=N'تخصیص' ") & " and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
                         cmd.CommandType = CommandType.Text
                         cmd.Parameters.AddWithValue("@sh_atf", t1.Text)
                         cmd.ExecuteNonQuery()
 
                         Dim UpdatCommand As New SqlClient.SqlCommand
-                        UpdatCommand.Connection = setcon()
+                        UpdatCommand.Connection = cmd.Connection
+                        UpdatCommand.Transaction = trn
                         UpdatCommand.CommandText = " update Takhsis1 set sanad=@sanad where code_d=@code_d and salmali='" & set_data.id_salmali & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
                         UpdatCommand.CommandType = CommandType.Text
                         UpdatCommand.Parameters.AddWithValue("@sanad", "")
                         UpdatCommand.Parameters.AddWithValue("@code_d", t1.Text)
-                        Try
-                            UpdatCommand.ExecuteNonQuery()
-                        Catch ex As Exception
-                        End Try
+                        UpdatCommand.ExecuteNonQuery()
+                        trn.Commit()
                         t4.Text = ""
                         set_sabt()
                     End If
@@ -133,7 +137,8 @@ Partial Public Class Form_Kh_Takhsis1
 
             End If
         Catch ex As Exception
-
+            If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         Try
