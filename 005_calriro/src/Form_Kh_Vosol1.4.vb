@@ -57,7 +57,8 @@ Partial Public Class Form_Kh_Vosol1
 
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, _
+                           MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
 
