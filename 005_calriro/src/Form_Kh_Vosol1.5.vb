@@ -347,10 +347,11 @@ Partial Public Class Form_Kh_Vosol1
             cmd.Parameters.AddWithValue("@sharh", t4.Text)
             cmd.Parameters.AddWithValue("@vosol", r1.Checked)
             cmd.Parameters.AddWithValue("@Bargashtsandog", r3.Checked)
-            ' Exceptions are swallowed, so a failed update, or a code matching no row, changes
+            ' A failed update is reported to the user; a code matching no row changes
             ' nothing and reports nothing.
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
