@@ -87,6 +87,7 @@ Partial Public Class Form_Kh_Vosol1
 
         End If
         'test sanad baste shode ya na?
+        Dim trn As SqlClient.SqlTransaction = Nothing
         Try
             ' An empty t3 means no voucher is linked, so there is nothing to return.
             If Trim(t3.Text) <> "" Then
@@ -101,7 +102,7 @@ Partial Public Class Form_Kh_Vosol1
                 sqlda.SelectCommand.CommandText = " select * from FrmFlagShow where FrmName='Form_sanad_h'  and code =" & Val(t3.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   "
                 sqlda.SelectCommand.CommandType = CommandType.Text
                 ' If the fill fails, the sanad1 table is never created. The count check below then
-                ' throws, and the outer Catch ends the return without a message.
+                ' throws, and the outer Catch ends the return with a message.
                 Try
                     sqlda.Fill(ds1, "sanad1")
                 Catch ex As Exception
@@ -132,6 +133,8 @@ Partial Public Class Form_Kh_Vosol1
 
                     Dim con1 As New SqlClient.SqlCommand
                     con1.Connection = ClsFunction.setcon
+                    trn = con1.Connection.BeginTransaction()
+                    con1.Transaction = trn
                     ' Only lines with this reference type and this form number are deleted, so
                     ' other lines in the same voucher stay.
                     con1.CommandText = " delete from  sanad2  where code_s=" & Val(t3.Text) & " and  sh_atf=@sh_atf and noe_atf =N'وصول چک' and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
@@ -139,7 +142,8 @@ Partial Public Class Form_Kh_Vosol1
                     con1.Parameters.AddWithValue("@sh_atf", t1.Text)
                     con1.ExecuteNonQuery()
                     Dim con As New SqlClient.SqlCommand
-                    con.Connection = ClsFunction.setcon
+                    con.Connection = con1.Connection
+                    con.Transaction = trn
 
                     con.CommandText = " update vosol_bargashti1 set code_s=@code_s where code=@code and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
                     con.CommandType = CommandType.Text
@@ -149,6 +153,7 @@ Partial Public Class Form_Kh_Vosol1
                     con.Parameters.AddWithValue("@code", t1.Text)
 
                     con.ExecuteNonQuery()
+                    trn.Commit()
 
                     ' After t3 is cleared, a second return reports the form as not registered.
                     t3.Text = ""
@@ -159,7 +164,8 @@ Partial Public Class Form_Kh_Vosol1
                 Pmsgbox.ShowMessage(1, " فرم شماره " + t1.Text + " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
