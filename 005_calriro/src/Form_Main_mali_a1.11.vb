@@ -39,9 +39,14 @@ Partial Public Class Form_Main_mali_a1
     End Sub
 
     ''' <summary>
-    ''' This handler goes straight to the fiscal year check, with no TestShow call before it.
+    ''' This handler checks access with TestShow before the fiscal year check.
     ''' </summary>
     Private Sub ButtonItem24_Click(sender As Object, e As EventArgs) Handles ButtonItem24.Click
+        Dim p As Boolean
+        p = set_data.TestShow("دریافت", "دفتر اسناد دریافتنی")
+        If p = False Then
+            Exit Sub
+        End If
         If RTrim(Mid(ToolStripTextBox5.Text, 11, Len(ToolStripTextBox5.Text))) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا سال مالی را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
