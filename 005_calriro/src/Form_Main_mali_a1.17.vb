@@ -134,7 +134,7 @@ Partial Public Class Form_Main_mali_a1
 
         ' Tag is set before the modal call and reset after it closes. The default instance is
         ' shared, so any later caller that does not set Tag finds "0".
-        Form_Daftare_Hesab.Tag = "0"
+        Form_Daftare_Hesab.Tag = "1"
         Form_Daftare_Hesab.ShowDialog()
         Form_Daftare_Hesab.Tag = "0"
     End Sub
