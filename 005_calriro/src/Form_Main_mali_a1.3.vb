@@ -129,6 +129,7 @@ Partial Public Class Form_Main_mali_a1
                             End If
 
                             If Val(selectsalmali) < 1300 Then
+                                Li.Clear()
 
                                 GoTo ingoto
 
@@ -186,6 +187,7 @@ Partial Public Class Form_Main_mali_a1
                             Li.Clear()
 
                         Catch ex As Exception
+                            Li.Clear()
 
                         End Try
 ingoto:
@@ -294,7 +296,7 @@ ingoto:
                             resaltPostDelete = JsonConvert.DeserializeObject(Of MyDetail2)(requestJsonDelete)
                             If resaltPostDelete.IsSuccess = True Then
                                 objDbfunctions.FunQryFensaro("insert into  SanadDeleteSazman select '" & Trim(dtSanadDelete.Rows(i)("salmali").ToString) & "' as  salmali,'" & Trim(dtSanadDelete.Rows(i)("code_s").ToString) & "' as  code_s,'" & Trim(dtSanadDelete.Rows(i)("code_a").ToString) & "' as  code_a,'" & Trim(dtSanadDelete.Rows(i)("code_sh").ToString) & "' as  code_sh,'" & Trim(dtSanadDelete.Rows(i)("code_b").ToString) & "' as  code_b,'" & Trim(dtSanadDelete.Rows(i)("code_da").ToString) & "' as  code_da,'" & Trim(dtSanadDelete.Rows(i)("code_dy").ToString) & "' as  code_dy,'" & Trim(dtSanadDelete.Rows(i)("Code_SSazman").ToString) & "'  as  Code_SSazman, '" & Trim(dtSanadDelete.Rows(i)("Code_sAsli").ToString) & "' as Code_sAsli, '" & Trim(dtSanadDelete.Rows(i)("EditeSanad").ToString) & "' as EditeSanad   ", ClsFunction.DataType.DataTable)
-                                TestSabt = True
+                                TestSabt = (i = 0 OrElse TestSabt)
                             Else
                                 TestSabt = False
 
@@ -302,6 +304,7 @@ ingoto:
 
 
                         Catch ex As Exception
+                            TestSabt = False
 
                         End Try
 
