@@ -20,7 +20,7 @@ Partial Public Class Form_Main_mali_a1
             SFrm_Tarif_Deh_a = New Form_Tarif_Deh
             SFrm_Tarif_Deh_a.ShowDialog()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         Try
