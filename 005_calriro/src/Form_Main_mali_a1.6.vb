@@ -49,7 +49,7 @@ Partial Class Form_Main_mali_a1
         Dim DT As New DataTable
         DT = objDbfunctions.FunQry(" select  code_g,code_k,code_m,code_t,code_mh,code_h_m,name_m,name_ma,sum(mab_bad)-sum(mab_bas),code_h from sanad where salmali=" & Trim(TextBox5.Text) & " and  (code_g=10 or code_g=11 or code_g=12) and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' group by code_g,code_k,code_m,code_t,code_mh,code_h_m,name_m,name_ma,code_h   having (sum(mab_bad)-sum(mab_bas)) <> 0  order by code_g , code_k ,code_m,code_t,code_mh", ClsFunction.DataType.DataTable)
         If DT.Rows.Count > 0 Then
-            DT = objDbfunctions.FunQry("select * from sanad where salmali=" & Trim(TextBox5.Text) & " and noe=1 And code_a='" & set_data.code_a & "' And code_sh = " & set_data.code_sh & " And code_b ='" & set_data.code_b & "' And code_da ='" & set_data.code_da & "' And code_dy ='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+            DT = objDbfunctions.FunQry("select * from sanad where salmali=" & Trim(TextBox5.Text) & " and noe=1 And code_a='" & set_data.code_a & "' And code_sh ='" & set_data.code_sh & "' And code_b ='" & set_data.code_b & "' And code_da ='" & set_data.code_da & "' And code_dy ='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
             If DT.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "حسابهای موقت ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
