@@ -204,7 +204,7 @@ Partial Public Class Form_Main_mali_a1
     ''' RemoveMenu returns zero on failure, which shows here as IntPtr.Zero. The handle should come
     ''' from GetSystemMenu with bRevert False.
     ''' </summary>
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Int32, ByVal wFlags As Int64) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Int32, ByVal wFlags As Int32) As IntPtr
     ''' <summary>
     ''' Pass bRevert as False to get a handle to the window's own editable copy of the system menu.
     ''' True discards earlier changes, restores the default menu and returns IntPtr.Zero, which must
