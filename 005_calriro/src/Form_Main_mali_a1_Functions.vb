@@ -39,6 +39,7 @@ Partial Public Class Form_Main_mali_a1
         If con.State = ConnectionState.Closed Then
             Return False
         Else
+            con.Close()
             Return True
         End If
     End Function
