@@ -458,16 +458,18 @@ Public Class Form_Morore_Daste_Cheka
                             AddChekKeys(selCmd, DataGridView1.Rows(i))
                             Dim selAd As New SqlDataAdapter(selCmd)
                             selAd.Fill(dt)
-                            ' If the key matches no row, Rows(0) throws. The outer Catch then
-                            ' shows the selection message, stops the loop, and leaves rows already
-                            ' voided in this pass as voided.
+                            ' If the key matches no row, the row is skipped.
+                            If dt.Rows.Count = 0 Then
+                                Continue For
+                            End If
                             If Val(dt.Rows(0).Item(0).ToString) > 0 Then
                                 Continue For
                             End If
                             Dim cmd As New SqlCommand
                             cmd.Connection = setcon()
-                            cmd.CommandText = " update moror_dasta_chek set vazeat=@vazeat   where " & ChekKeyFilter()
+                            cmd.CommandText = " update moror_dasta_chek set vazeat=@vazeat   where salmali=@salmali and " & ChekKeyFilter()
                             cmd.CommandType = CommandType.Text
+                            cmd.Parameters.AddWithValue("@salmali", id_salmali.ToString)
                             AddChekKeys(cmd, DataGridView1.Rows(i))
                             cmd.Parameters.AddWithValue("@vazeat", "2")
                             cmd.ExecuteNonQuery()
@@ -484,7 +486,7 @@ Public Class Form_Morore_Daste_Cheka
 
             End If
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا چک مورد نظر را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 
