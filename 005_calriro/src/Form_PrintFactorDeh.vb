@@ -222,7 +222,9 @@ Public Class Form_PrintFactorDeh
                     Dim dt22 As New DataTable
                     Try
                         da2.Fill(dt2)
-                    Catch
+                    Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "پیغام")
+                        Exit Sub
                     End Try
 
                     If dt2.Rows.Count > 0 Then
@@ -376,7 +378,7 @@ Public Class Form_PrintFactorDeh
     Private Sub DataGridView2_CellEdited(sender As Object, e As ColumnActionEventArgs) Handles DataGridView2.CellEdited
         Try
             ' Insert is tried first. Any exception from it, not only a duplicate, leads to the
-            ' update below, and a failed update is ignored.
+            ' update below, and a failed update is shown to the user.
             Dim cmd As New SqlClient.SqlCommand(" insert into  Table_MoshtariyanPricePay  SELECT    @code_a as code_a,  @code_sh as code_sh,  @code_b as code_b, @code_da as code_da,  @code_dy as code_dy,  @sal as sal,  @date as date, @shomare as shomare, @bank as bank, @NameDy as NameDy   ", cone)
             cmd.Parameters.AddWithValue("@code_a", DataGridView2.CurrentRow.Cells(3).Value.ToString)
             cmd.Parameters.AddWithValue("@code_sh", DataGridView2.CurrentRow.Cells(4).Value.ToString)
@@ -405,6 +407,7 @@ Public Class Form_PrintFactorDeh
                 cmd.Parameters.AddWithValue("@sal", ComboBox1.Text.Trim)
                 cmd.ExecuteNonQuery()
             Catch ex1 As Exception
+                Pmsgbox.ShowMessage(1, ex1.Message, "پیغام")
             End Try
         End Try
     End Sub
