@@ -192,7 +192,7 @@ Public Class Form_Sabte_Budge
         Try
             ' With no rows, indexing throws and the catch leaves sabt_form at its previous value
             ' rather than resetting it.
-            sabt_form = CInt(Val(dtab.Rows(0).Item(9)))
+            sabt_form = If(CBool(dtab.Rows(0).Item(9)), -1, 0)
         Catch ex As Exception
 
         End Try
@@ -307,14 +307,15 @@ Public Class Form_Sabte_Budge
 
     ''' <summary>
     ''' Writes the current row's amount to boje. The row is identified by the hidden code_g/k/m/t/t2
-    ''' cells plus the year and context. The amount is a parameter, and the amount cell must hold a
-    ''' number for CDec.
+    ''' cells plus the year and context. The amount is a parameter; an emptied amount cell is
+    ''' saved as 0.
     ''' </summary>
     Private Sub sabt()
         Dim cm As New SqlCommand
         cm.Connection = ClsFunction.setcon()
         cm.CommandText = " update boje set " & mablag & "=@mab_m where code_k='" & Val((DataGridView1.CurrentRow.Cells(4).Value.ToString)) & "'and code_g='" & Val((DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "'and code_m='" & Val((DataGridView1.CurrentRow.Cells(5).Value.ToString)) & "' and code_t='" & Val((DataGridView1.CurrentRow.Cells(6).Value.ToString)) & "'and code_t2='" & Val((DataGridView1.CurrentRow.Cells(7).Value.ToString)) & "' and salmali=" & Trim(id_salmali.ToString) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'"
         cm.CommandType = CommandType.Text
+        If Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) = "" Then DataGridView1.CurrentRow.Cells(2).Value = 0D
         cm.Parameters.AddWithValue("@mab_m", CDec(DataGridView1.CurrentRow.Cells(2).Value.ToString))
         cm.ExecuteNonQuery()
         TextBoxX4.Text = CStr(sum_mab())
