@@ -9,7 +9,7 @@ Partial Public Class Form_Show_Dafater
     ''' <summary>
     ''' Gathers the lines of every ticked account into one table and opens the print layout picked
     ''' by ComboBox3 and ComboBox5. Any exception that reaches the outer Catch ends the method
-    ''' without a message.
+    ''' after showing its message.
     ''' </summary>
     Public Sub printKoleHame(ByVal M As Boolean, ByVal ex As Boolean, ByVal ss As String)
         Dim h_m As New DataTable
@@ -95,11 +95,11 @@ Partial Public Class Form_Show_Dafater
                     ' pass writes to rows 3 and 4.
                     iii = dt_name1.Rows.Count
                     If table.Columns.Count > 0 Then
-                        ' The schema is copied only from the first table that has columns, and
-                        ' values are copied by position. Every later table must therefore have its
-                        ' columns in the same order and at least as many of them.
-                        If dt_name1.Columns.Count < 1 Then
-                            For ii = 0 To table.Columns.Count - 1
+                        ' Columns a table has beyond those already in dt_name1 are appended, and
+                        ' values are copied by position. Every later table must therefore keep
+                        ' the earlier columns in the same order.
+                        If dt_name1.Columns.Count < table.Columns.Count Then
+                            For ii = dt_name1.Columns.Count To table.Columns.Count - 1
                                 dt_name1.Columns.Add(table.Columns(ii).ColumnName, table.Columns(ii).DataType)
                             Next
 
@@ -243,7 +243,7 @@ Partial Public Class Form_Show_Dafater
 
             ' VB's And does not short-circuit, so every Items(n) in these conditions is read even
             ' when the form is hidden. ComboBox3 needs at least three items and ComboBox5 at least
-            ' seven, or the first out-of-range index ends the method silently in the outer Catch.
+            ' seven, or the first out-of-range index ends the method in the outer Catch.
             If Form_Daftare_Kol11.Visible = True And Form_Daftare_Kol11.ComboBox3.Text = Trim(Form_Daftare_Kol11.ComboBox3.Items(0)) And Trim(Form_Daftare_Kol11.ComboBox5.Text) = Trim(Form_Daftare_Kol11.ComboBox5.Items(1)) Then
                 Call filter_chap()
 
@@ -433,7 +433,7 @@ Partial Public Class Form_Show_Dafater
             End If
 
         Catch ex2 As Exception
-
+            Call Pmsgbox.ShowMessage(1, ex2.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
