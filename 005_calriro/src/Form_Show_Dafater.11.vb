@@ -101,6 +101,7 @@ Partial Public Class Form_Show_Dafater
       Pmsgbox.ShowMessage(1, "لطفا حساب مورد نظر را انتخاب نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
       Exit Sub
     End If
+    If table_radif.Rows.Count > 0 Then table = table_radif
     ' Items(1) of ComboBox3 selects the row-matched report, and Items(0) selects the
     ' combined-voucher reports further down.
     If Form_Daftare_Tafsili.Visible And Form_Daftare_Tafsili.ComboBox3.Text = Trim(Form_Daftare_Tafsili.ComboBox3.Items(1)) Then
@@ -145,6 +146,7 @@ Partial Public Class Form_Show_Dafater
       ' the viewer instead.
       If ex And table.Rows.Count > 0 Then p_r.ExportToDisk(ExportFormatType.ExcelRecord, ss) : Exit Sub
 
+      CloseViewerReport()
       Form_gozaresh.CrystalReportViewer1.ReportSource = p_r
       If M And table.Rows.Count > 0 Then
         ' One collated copy, pages 1 to 1000. Pages past 1000 are not printed.
@@ -186,6 +188,7 @@ Partial Public Class Form_Show_Dafater
 
         If ex And table.Rows.Count > 0 Then p_r.ExportToDisk(ExportFormatType.ExcelRecord, ss) : Exit Sub
 
+        CloseViewerReport()
         Form_gozaresh.CrystalReportViewer1.ReportSource = p_r
         If M And table.Rows.Count > 0 Then
           p_r.PrintToPrinter(1, True, 1, 1000)
@@ -230,6 +233,7 @@ Partial Public Class Form_Show_Dafater
         ' This export and the printing below are still inside the ComboBox4 Items(1) branch.
         If ex And table.Rows.Count > 0 Then p_r2.ExportToDisk(ExportFormatType.ExcelRecord, ss) : Exit Sub
 
+        CloseViewerReport()
         Form_gozaresh.CrystalReportViewer1.ReportSource = p_r2
         If M And table.Rows.Count > 0 Then
           p_r2.PrintToPrinter(1, True, 1, 1000)
@@ -239,5 +243,13 @@ Partial Public Class Form_Show_Dafater
 
     End If
 
+  End Sub
+
+  Private Sub CloseViewerReport()
+    Dim old As ReportDocument = TryCast(Form_gozaresh.CrystalReportViewer1.ReportSource, ReportDocument)
+    If old IsNot Nothing Then
+      old.Close()
+      old.Dispose()
+    End If
   End Sub
 End Class
