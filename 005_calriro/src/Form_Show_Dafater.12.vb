@@ -896,7 +896,7 @@ Partial Public Class Form_Show_Dafater
             If Form_Daftare_Hesab.Tag = "0" Then
                 report_m.SetParameterValue("Noe", "دفتر حساب مطابق ردیف سند")
             Else
-                report_m.SetParameterValue("Noe", "دفتر حساب مطابق ردیف سند")
+                report_m.SetParameterValue("Noe", "دفتر حساب مراکز هزینه مطابق ردیف سند")
 
             End If
             If datefilter = True Then
