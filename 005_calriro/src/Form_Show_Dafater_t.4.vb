@@ -173,6 +173,7 @@ Partial Public Class Form_Show_Dafater_t
             End If
         Catch ex As Exception
             set_data.id_salmali = s_m
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
