@@ -217,7 +217,7 @@ Public Class Form_Show_Daftare_Etebarat
         Try
             ' The distinct document count goes to the hidden TextBoxX3. Any failure leaves the
             ' previous value in place.
-            dt_boje = objDbfunctions.FunQry(" select  DISTINCT code_s from  daftar_atabarat where sabt_m =1 and salmali=" & Trim(set_data.id_salmali.ToString) & s1 & s2 & s3 & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+            dt_boje = objDbfunctions.FunQry(" select  DISTINCT code_s from  daftar_atabarat where sabt_m =1 and salmali=" & Trim(set_data.id_salmali.ToString) & s1 & s2 & s3 & s6 & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
             TextBoxX3.Text = dt_boje.Rows.Count
         Catch ex As Exception
 
