@@ -37,6 +37,24 @@ Public Class TreasuryTests
         End Using
     End Sub
 
+    ' A request number typed digit by digit (1, then 12) leaves this user holding request 12 only
+    ' while the form is open, so request 1 stays open to other users.
+    <Fact>
+    Public Sub FundRequestNumberTypedHoldsOnlyItsOwnLock()
+        Using w = AccountingWindow.Open()
+            Exec("delete from FrmFlag where FrmName='Form_Kh_Darkhast1'", sys:=True)
+            Dim held As DataTable = Nothing
+            Dim seen = ClickThrough(w.Item("درخواستوجهToolStripMenuItem"),
+                Sub(f)
+                    TypeIn(f, "t1", "1")
+                    TypeIn(f, "t1", "12")
+                    held = Query("select code from FrmFlag where FrmName='Form_Kh_Darkhast1' and CodeKarbar=@u", sys:=True, args:={"@u", Val(set_data.code)})
+                End Sub)
+            Assert.True(held IsNot Nothing, String.Join(" / ", seen))
+            Assert.Equal({"12"}, held.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray())
+        End Using
+    End Sub
+
     ' A cash payment (پرداخت): cash ticked and its amount typed make the header; the payer (a bank
     ' account, the picker's bank list) and the recipient are picked with F1 in t5 and t9, which opens
     ' the recipient's related-party box t11. Save asks for that party, which F1 in t11 picks; Save then
