@@ -13,7 +13,7 @@ Partial Public Class Form_Kh_DaryaftListA
     Inherits System.Windows.Forms.Form
 
     Private Sub چاپقراردادباجریمهفرمت2ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپقراردادباجریمهفرمت2ToolStripMenuItem.Click
-        ' If there is no current row, the exception is swallowed and no dialog opens.
+        ' If there is no current row, no dialog opens and the catch below says why.
         Try
             ' Val turns a non-numeric cell into 0, and the number is then stored as text, so the
             ' SQL compares formatted numbers. Cells 6 to 12 hold the seven account codes in this
@@ -44,7 +44,11 @@ Partial Public Class Form_Kh_DaryaftListA
 
 
         Catch ex As Exception
-
+            If GridEX1.CurrentRow Is Nothing Then
+                Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نماييد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End Try
 
     End Sub
