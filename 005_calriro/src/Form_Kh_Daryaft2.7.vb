@@ -119,9 +119,9 @@ Partial Public Class Form_Kh_Daryaft2
                 End If
                 Dim msbj As Double
                 msbj = 0
-                ' Each calculation form gets its own Try, so if one fails msbj still holds the
-                ' other's column-10 total. The first form is calculated up to date_roze and the
-                ' second up to the date in t2.
+                ' msbj adds column 10 of both calculation forms; if either fails, the error ends
+                ' the print. The first form is calculated up to date_roze and the second up to the
+                ' date in t2.
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = TextboxX_fensaro1.Text.Trim
                     Form_Kh_Tarif_Agsatjarayem1.code_g_daramad = code_g_daramad
@@ -141,7 +141,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Try
@@ -160,7 +160,7 @@ Partial Public Class Form_Kh_Daryaft2
                         Next
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 Dim whereRds As String = ""
                 whereRds = "  and code_gv_daramad=" & code_gv_daramad & _

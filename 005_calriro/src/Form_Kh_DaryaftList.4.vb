@@ -128,8 +128,7 @@ Partial Public Class Form_Kh_DaryaftList
 
                 ' Both calculation forms add column 10 of their result into the same mab_qest. The
                 ' first form uses today's date and the second uses date_pardakht. An exception
-                ' inside either block is swallowed. The total then keeps whatever was added before
-                ' the failure.
+                ' inside either block ends the print with its message.
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = TextboxX_fensaro2.Text.Trim
                     Form_Kh_Tarif_Agsatjarayem1.code_g_daramad = code_g_daramad
@@ -148,7 +147,7 @@ Partial Public Class Form_Kh_DaryaftList
                         Next
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = TextboxX_fensaro2.Text.Trim
@@ -167,7 +166,7 @@ Partial Public Class Form_Kh_DaryaftList
                     End If
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Dim strshashkhas As String = ""

@@ -189,8 +189,8 @@ Partial Public Class Form_Kh_DaryaftListA
                 Dim msbj3 As Double = 0
 
                 ' Penalties are worked out twice and added together: once on this form with
-                ' today's date, and once on the second form with dateh. Each run is wrapped in its
-                ' own Try, so if one fails the other's total is still used.
+                ' today's date, and once on the second form with dateh. If either run fails, the
+                ' error ends the print.
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = TextboxX_fensaro2.Text.Trim
                     Form_Kh_Tarif_Agsatjarayem1.code_g_daramad = code_g_daramad
@@ -211,7 +211,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         Next
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = TextboxX_fensaro2.Text.Trim
@@ -230,7 +230,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         Next
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
 

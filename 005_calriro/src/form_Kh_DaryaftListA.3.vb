@@ -146,8 +146,8 @@ Partial Public Class Form_Kh_DaryaftListA
                     End If
                 End If
                 ' msbj adds column 10 of two instalment schedules. The first is worked out as of
-                ' today and the second as of date_d. If either calculation fails, its part is left
-                ' out and printing goes on.
+                ' today and the second as of date_d. If either calculation fails, the error ends
+                ' the print.
                 Dim msbj As Double = 0
                 Try
                     Form_Kh_Tarif_Agsatjarayem1.t2.Text = TextboxX_fensaro2.Text.Trim
@@ -171,7 +171,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 Try
                     Form_Kh_Tarif_Agsatjarayem.t2.Text = TextboxX_fensaro2.Text.Trim
@@ -193,7 +193,7 @@ Partial Public Class Form_Kh_DaryaftListA
 
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 rep1.SetParameterValue("msbj", msbj)
 
