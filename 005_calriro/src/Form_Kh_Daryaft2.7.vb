@@ -9,8 +9,8 @@ Partial Public Class Form_Kh_Daryaft2
     ''' <summary>
     ''' Builds and shows the participation report for the subscriber chosen by code_gv_daramad and
     ''' code_zv_daramad, then adds one to that subscriber's print count. The daramad code fields
-    ''' must be set before the click. Any exception ends the method silently without showing the
-    ''' report.
+    ''' must be set before the click. Any exception ends the method with its message, without
+    ''' showing the report.
     ''' </summary>
     Private Sub چاپفرمت3ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپفرمت3ToolStripMenuItem.Click
         Try
@@ -212,7 +212,7 @@ Partial Public Class Form_Kh_Daryaft2
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gv_daramad & "' and code_m='" & code_zv_daramad & "'  ", ClsFunction.DataType.DataTable)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
