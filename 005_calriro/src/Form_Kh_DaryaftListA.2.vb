@@ -185,8 +185,8 @@ Partial Public Class Form_Kh_DaryaftListA
 
     End Sub
     ''' <summary>
-    ''' The body matches chpBasarbargMostagim line for line, including the mosharekat report class
-    ''' and the two-copy print call.
+    ''' The body matches chpBasarbargMostagim line for line, except that it prints the
+    ''' mosharekatA report, as ToolStripMenuItem13_Click shows it.
     ''' </summary>
     Sub chpBedonsarbargMostagim()
 
@@ -209,7 +209,7 @@ Partial Public Class Form_Kh_DaryaftListA
                         If dt.Rows.Count > 0 Then
                         Else
 
-                            Dim Report_A As New mosharekat
+                            Dim Report_A As New mosharekatA
 
                             Report_A.RecordSelectionFormula = "  ({daryaftmaliprint.code_d}<>0 or  ({daryaftmaliprint.code_d}=0 and  {daryaftmaliprint.noe}<>3)) and  {daryaftmaliprint.code_a}='" & set_data.code_a & "'  and {daryaftmaliprint.code_sh}='" & set_data.code_sh & "' and {daryaftmaliprint.code_b}='" & set_data.code_b & "' and {daryaftmaliprint.code_da}='" & set_data.code_da & "' and {daryaftmaliprint.code_dy}='" & set_data.code_dy & "'  and {daryaftmaliprint.code_g_daramad}=" & Val(GridEX1.GetRow(a).Cells(6).Value.ToString()) & "  and {daryaftmaliprint.code_k_daramad}=" & Val(GridEX1.GetRow(a).Cells(7).Value.ToString()) & " and {daryaftmaliprint.code_m_daramad}=" & Val(GridEX1.GetRow(a).Cells(8).Value.ToString()) & " and {daryaftmaliprint.code_t_daramad}=" & Val(GridEX1.GetRow(a).Cells(9).Value.ToString()) & " and {daryaftmaliprint.code_t2_daramad}=" & Val(GridEX1.GetRow(a).Cells(10).Value.ToString()) & "  and {daryaftmaliprint.code_gv_daramad}=" & Val(GridEX1.GetRow(a).Cells(11).Value.ToString()) & " and {daryaftmaliprint.code_zv_daramad}=" & Val(GridEX1.GetRow(a).Cells(12).Value.ToString()) & " and {daryaftmaliprint.vaziat}<>'bargashti'  and {daryaftmaliprint.vaziat}<>'odati'  "
                             Dim noenoma As String
