@@ -206,6 +206,9 @@ Partial Public Class Form_Kh_Daryaft2
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
 
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
 
                 ' The counter rises after the viewer closes, whether or not anything was printed.
                 ' If an earlier step throws, the outer Catch skips this update.

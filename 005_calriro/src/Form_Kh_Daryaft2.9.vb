@@ -189,6 +189,9 @@ Partial Public Class Form_Kh_Daryaft2
                 '=======================================================================================
                 Form_gozaresh.CrystalReportViewer1.ReportSource = mosharekatC22
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                mosharekatC22.Close()
+                mosharekatC22.Dispose()
                 '=======================================================================================
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gv_daramad & "' and code_m='" & code_zv_daramad & "'  ", ClsFunction.DataType.DataTable)
 

@@ -53,6 +53,9 @@ Partial Public Class Form_Kh_DaryaftList
                 ' ShowDialog blocks until the viewer closes, so the counter below goes up once per
                 ' opening of the viewer, whether or not anything was actually printed.
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                frmMosharexat.Close()
+                frmMosharexat.Dispose()
                 ' This updates every zirgroh_vabaste row with this code_groh and code_m, so all of
                 ' them count as printed.
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & Val(GridEX1.CurrentRow.Cells(11).Value.ToString) & "' and code_m='" & (Val(GridEX1.CurrentRow.Cells(12).Value.ToString)) & "'  ", ClsFunction.DataType.DataTable)
@@ -93,6 +96,9 @@ Partial Public Class Form_Kh_DaryaftList
                 frmMosharexat.SetParameterValue("noenoma", tit)
                 Form_gozaresh.CrystalReportViewer1.ReportSource = frmMosharexat
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                frmMosharexat.Close()
+                frmMosharexat.Dispose()
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & Val(GridEX1.CurrentRow.Cells(11).Value.ToString) & "' and code_m='" & (Val(GridEX1.CurrentRow.Cells(12).Value.ToString)) & "'  ", ClsFunction.DataType.DataTable)
                 Exit Sub
             End If
@@ -183,6 +189,8 @@ laX1:
                         Dim tit As String = Trim(GridEX1.GetRow(i).Cells(1).Value.ToString)
                         frmMosharexat.SetParameterValue("noenoma", tit)
                         frmMosharexat.PrintToPrinter(2, True, 1, 1000)
+                        frmMosharexat.Close()
+                        frmMosharexat.Dispose()
                         axTprt = True
                     End If
 

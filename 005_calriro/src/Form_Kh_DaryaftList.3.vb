@@ -222,6 +222,9 @@ Partial Public Class Form_Kh_DaryaftList
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpt_mosharekat
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rpt_mosharekat.Close()
+                rpt_mosharekat.Dispose()
 
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & (code_gv_daramad) & "' and code_m='" & (code_zv_daramad) & "'  ", ClsFunction.DataType.DataTable)
 

@@ -236,6 +236,9 @@ Partial Public Class Form_Kh_DaryaftList
                 ' ShowDialog blocks until the viewer closes. The print counter is raised only
                 ' after that, and only if nothing above threw.
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                RP1.Close()
+                RP1.Dispose()
 
                 ' This raises the count on every zirgroh_vabaste row for this group and subgroup,
                 ' not just one record.

@@ -61,6 +61,9 @@ Partial Public Class Form_Kh_DaryaftListA
                 ' ShowDialog blocks until the viewer closes. The count below goes up whether or
                 ' not the user actually printed from the viewer.
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                Report_A.Close()
+                Report_A.Dispose()
 
                 ' Increments every zirgroh_vabaste row matching this code_groh and code_m pair. If
                 ' this fails, the certificate has been shown but not counted.
@@ -109,6 +112,9 @@ Partial Public Class Form_Kh_DaryaftListA
                 Report_A.SetParameterValue("noenoma", noenoma)
                 Form_gozaresh.CrystalReportViewer1.ReportSource = Report_A
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                Report_A.Close()
+                Report_A.Dispose()
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & Val(GridEX1.CurrentRow.Cells(11).Value.ToString()) & "' and code_m='" & Val(GridEX1.CurrentRow.Cells(12).Value.ToString()) & "'  ", ClsFunction.DataType.DataTable)
 
             End If

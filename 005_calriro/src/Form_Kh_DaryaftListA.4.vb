@@ -184,6 +184,9 @@ Partial Public Class Form_Kh_DaryaftListA
                 Crpt.SetParameterValue("Email", IdGa)
                 Form_gozaresh.CrystalReportViewer1.ReportSource = Crpt
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                Crpt.Close()
+                Crpt.Dispose()
 
                 objDbfunctions.FunQry("update zirgroh_vabaste set   PrintOragM=PrintOragM+1  where  code_groh='" & code_gvd & "' and code_m='" & code_zvd & "'  ", ClsFunction.DataType.DataTable)
             End If

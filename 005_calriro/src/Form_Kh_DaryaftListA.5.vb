@@ -269,6 +269,9 @@ Partial Public Class Form_Kh_DaryaftListA
                 ' whether or not anything was printed.
                 Form_gozaresh.CrystalReportViewer1.ReportSource = crd
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                crd.Close()
+                crd.Dispose()
 
                 ' This increments every zirgroh_vabaste row for this group and subgroup. It is
                 ' reached only if nothing above has thrown.

@@ -212,6 +212,9 @@ Partial Public Class Form_Kh_DaryaftListA
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep1
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rep1.Close()
+                rep1.Dispose()
                 ' This runs only after the viewer dialog closes, so the count goes up once for
                 ' each viewing, whether or not the report was sent to a printer. It updates every
                 ' zirgroh_vabaste row with this groh and code_m.
