@@ -108,7 +108,7 @@ Partial Public Class Form_Kh_Daryaft2
                 dt2 = objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh = GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv_daramad & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv_daramad & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g_daramad & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k_daramad & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m_daramad & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t_daramad & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
                 If dt2.Rows.Count > 0 Then
                     idGimatGA = dt2.Rows(0).Item("IdGa").ToString.Trim
-                    gimatga = dt2.Rows(0).Item("GimatGA").ToString.Trim
+                    gimatga = Val(Replace(dt2.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     ' Only exactly 50 percent halves the values. Math.Round rounds halves to even,
                     ' so 150,000,001 / 2 gives 75,000,000.
                     If Val(dt2.Rows(0).Item(2).ToString) = 50 Then

@@ -85,7 +85,7 @@ Partial Public Class Form_Kh_Daryaft2
                                          " and  ertabat_zirgroh_vabaste.code_m='" & code_m_daramad & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t_daramad & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
                 If dtb.Rows.Count > 0 Then
                     ID_ga = dtb.Rows(0).Item("IdGa").ToString.Trim
-                    mab1 = dtb.Rows(0).Item("GimatGA").ToString.Trim
+                    mab1 = Val(Replace(dtb.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     If Val(dtb.Rows(0).Item(2).ToString) = 50 Then
                         mab1 = Math.Round(mab1 / 2)
                         GimatKh = Math.Round(GimatKh / 2)

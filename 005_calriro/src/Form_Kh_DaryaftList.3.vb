@@ -147,7 +147,7 @@ Partial Public Class Form_Kh_DaryaftList
 
                     IdGroohGa = dt.Rows(0)("IdGa").ToString.Trim
 
-                    GimatGa = CDbl(dt.Rows(0)("GimatGA").ToString.Trim)
+                    GimatGa = Val(Replace(dt.Rows(0)("GimatGA").ToString.Trim, ",", ""))
 
                     If Val(dt.Rows(0)(2).ToString) = 50 Then
 

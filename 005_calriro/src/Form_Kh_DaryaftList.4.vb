@@ -112,7 +112,7 @@ Partial Public Class Form_Kh_DaryaftList
 & "  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     IdGarp = dt.Rows(0)("IdGa").ToString.Trim
-                    mab_gr = dt.Rows(0)("GimatGA").ToString.Trim
+                    mab_gr = Val(Replace(dt.Rows(0)("GimatGA").ToString.Trim, ",", ""))
                     If Val(dt.Rows(0)(2).ToString) = 50 Then
                         ' Math.Round uses banker's rounding by default. So 7 / 2 = 3.5 rounds to
                         ' 4, but 5 / 2 = 2.5 rounds to 2. mab_gr and gra are halved together, and

@@ -198,7 +198,7 @@ Partial Public Class Form_Kh_DaryaftList
                             "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2 & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", DataType.DataTable)
                 If dt3.Rows.Count > 0 Then
                     shd2 = dt3.Rows(0).Item("IdGa").ToString.Trim
-                    gimatGa = dt3.Rows(0).Item("GimatGA").ToString.Trim
+                    gimatGa = Val(Replace(dt3.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     If Val(dt3.Rows(0).Item(2).ToString) = 50 Then
                         ' Math.Round rounds halves to even, so a GimatGA of 1,000,001 halves to
                         ' 500,000.

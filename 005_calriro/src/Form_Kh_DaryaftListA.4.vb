@@ -97,7 +97,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 DTDV1 = objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh = GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gvd & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zvd & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_gD & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_kD & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_mD & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_tD & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2 & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable)
                 If DTDV1.Rows.Count > 0 Then
                     IdGa = DTDV1.Rows(0).Item("IdGa").ToString.Trim
-                    GimatGA = DTDV1.Rows(0).Item("GimatGA").ToString.Trim
+                    GimatGA = Val(Replace(DTDV1.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
                     If Val(DTDV1.Rows(0).Item(2).ToString) = 50 Then
                         GimatGA = Round(GimatGA / 2)
                         DaraGoroh = Round(DaraGoroh / 2)

@@ -174,7 +174,7 @@ Partial Public Class Form_Kh_DaryaftListA
                 dtawh = DirectCast(objDbfunctions.FunQry("SELECT        GimatGathe.IdGa, GimatGathe.GimatGA,ertabat_zirgroh_vabaste.DarsadMoharekat  FROM            ertabat_zirgroh_vabaste INNER JOIN    GimatGathe ON ertabat_zirgroh_vabaste.ShomareGroh = GimatGathe.IdGo where  ertabat_zirgroh_vabaste.salmali=" & Val(set_data.id_salmali) & "    and  ertabat_zirgroh_vabaste.code_groh='" & code_gv_daramad & "' and  ertabat_zirgroh_vabaste.code_zirgroh='" & code_zv_daramad & "'  and   ertabat_zirgroh_vabaste.code_g='" & code_g_daramad & "'  and  ertabat_zirgroh_vabaste.code_k='" & code_k_daramad & "'  and  ertabat_zirgroh_vabaste.code_m='" & code_m_daramad & "'  and  ertabat_zirgroh_vabaste.code_t='" & code_t_daramad & "'  and  ertabat_zirgroh_vabaste.code_t2='" & code_t2_daramad & "' and  ertabat_zirgroh_vabaste.ertabat=1     ", ClsFunction.DataType.DataTable), DataTable)
                 If dtawh.Rows.Count > 0 Then
                     code_GA_REF = (dtawh.Rows(0).Item("IdGa").ToString).Trim
-                    mab1 = (dtawh.Rows(0).Item("GimatGA").ToString).Trim
+                    mab1 = Val(Replace(dtawh.Rows(0).Item("GimatGA").ToString.Trim, ",", ""))
 
                     ' A share percentage of exactly 50 halves both amounts with Math.Round, which
                     ' rounds halves to even: 580000000 becomes 290000000, and a mab1 of 1000001

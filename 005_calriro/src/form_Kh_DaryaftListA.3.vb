@@ -133,9 +133,8 @@ Partial Public Class Form_Kh_DaryaftListA
                 If dta2.Rows.Count > 0 Then
 
                     email = dta2.Rows(0).Item("IdGa").ToString().Trim()
-                    ' The text is converted implicitly to Double. A value that is not numeric
-                    ' throws, and the outer Catch handles it.
-                    gimat_gh = dta2.Rows(0).Item("GimatGA").ToString().Trim()
+                    ' An empty GimatGA reads as 0; thousands separators are removed first.
+                    gimat_gh = Val(Replace(dta2.Rows(0).Item("GimatGA").ToString().Trim, ",", ""))
                     If Val(dta2.Rows(0).Item(2).ToString()) = 50 Then
                         ' When the share is 50 percent, both values are halved. Math.Round uses
                         ' banker's rounding, so 1,000,001 becomes 500,000, since 500,000.5 goes to
