@@ -425,6 +425,28 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' A receipt number typed that no receipt has (7, then cleared) holds no lock for other users
+    ' (FrmFlag, the system database) once the person moves on.
+    <Fact>
+    Public Sub ReceiptNumberWithNoReceiptIsNotLeftLocked()
+        Exec("delete from daryaft1 where salmali=@y and code_dy='0'", args:={"@y", Year})
+        Exec("delete from FrmFlag where FrmName='Form_Kh_Daryaft2'", sys:=True)
+        set_narmafzar.system_daryaft = True
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "دریافتToolStripMenuItem1"), "Form_Kh_Daryaft2",
+                               Sub(f)
+                                   TypeIn(f, "t1", "7")
+                                   TypeIn(f, "t1", "")
+                               End Sub)
+            Dim locks = Query("select code from FrmFlag where FrmName='Form_Kh_Daryaft2'", sys:=True)
+            Assert.True(locks.Rows.Count = 0, "locks " & String.Join(",", locks.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString())) & " / " & String.Join(" / ", seen))
+        Finally
+            set_narmafzar.system_daryaft = False
+            Leave(main)
+        End Try
+    End Sub
+
     ' F1 in the box opens the account picker; the account's row is clicked and chosen there.
     Private Sub Picking(f As Form, box As String, code_h As String)
         Working(New Action(Sub() Raise(Ctl(Of Control)(f, box), "OnKeyUp", New KeyEventArgs(Keys.F1))), "Form_entakhab_hasab_asli",
