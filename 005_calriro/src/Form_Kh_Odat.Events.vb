@@ -127,6 +127,7 @@ Partial Public Class Form_Kh_Odat
             Dim found As Boolean = False
             If Val(t1.Text) > 0 AndAlso test_shabake() Then
                 OdatFlag("if not exists (select 1 from FrmFlag where" & FlagKeys & ") insert into FrmFlag(CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy) values(@karbar, @frm, @code, @salmali, @code_a, @code_sh, @code_b, @code_da, @code_dy)", t1.Text)
+                TextBox22.Text = t1.Text
                 Dim cmd As New SqlCommand("SELECT date, code_s, sharh FROM odat_chek_dayafti1 where code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
                 AddOdatKeys(cmd)
                 Dim dt As New DataTable
@@ -135,7 +136,6 @@ Partial Public Class Form_Kh_Odat
                     t2.Text = Trim(dt.Rows(0)("date").ToString)
                     t3.Text = Trim(dt.Rows(0)("code_s").ToString)
                     t4.Text = Trim(dt.Rows(0)("sharh").ToString)
-                    TextBox22.Text = t1.Text
                     found = True
                 End If
             End If
