@@ -56,6 +56,8 @@ Partial Public Class Form_Kh_Nagd
                     ' one is closed.
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                     Form_gozaresh.ShowDialog()
+                    rpt1.Close()
+                    rpt1.Dispose()
                 Catch ex As Exception
                     Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
@@ -106,6 +108,8 @@ Partial Public Class Form_Kh_Nagd
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                     Form_gozaresh.ShowDialog()
+                    rpt1.Close()
+                    rpt1.Dispose()
                 Catch ex As Exception
                 End Try
             Else
@@ -126,6 +130,8 @@ Partial Public Class Form_Kh_Nagd
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                     Form_gozaresh.ShowDialog()
+                    rpt1.Close()
+                    rpt1.Dispose()
                 Catch ex As Exception
                 End Try
             End If
@@ -148,6 +154,8 @@ Partial Public Class Form_Kh_Nagd
                     If NextPrint = False Then Exit For
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                     Form_gozaresh.ShowDialog()
+                    rpt1.Close()
+                    rpt1.Dispose()
                 Catch ex As Exception
                 End Try
             Next
@@ -175,6 +183,8 @@ Partial Public Class Form_Kh_Nagd
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rpt1
                 Form_gozaresh.ShowDialog()
+                rpt1.Close()
+                rpt1.Dispose()
             Catch ex As Exception
             End Try
         End If

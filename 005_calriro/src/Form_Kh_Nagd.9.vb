@@ -115,6 +115,8 @@ Partial Public Class Form_Kh_Nagd
             If taki = True Then
                 Form_gozaresh.CrystalReportViewer1.ReportSource = myRpt
                 Form_gozaresh.ShowDialog()
+                myRpt.Close()
+                myRpt.Dispose()
                 Exit Sub
             End If
 
