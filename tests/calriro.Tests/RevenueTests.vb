@@ -91,4 +91,48 @@ Public Class RevenueTests
             set_narmafzar.system_daramad = False
         End Try
     End Sub
+
+    ' A deposit slip shared to its revenue account, opened again by typing its number, edited with
+    ' its amount unchanged (the amount box left) and saved, keeps its revenue share.
+    <Fact>
+    Public Sub DepositSlipOpenedByItsNumberAndEditedKeepsItsRevenueShare()
+        set_narmafzar.system_daramad = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from Fish where salmali=@y and code_dy='0'; delete from FishDaramad where salmali=@y and code_dy='0'", args:={"@y", y})
+                Account(y, "بانک ملی جاری", 1, 11, 2, 1)
+                Account(y, "عوارض ساختمان", modPublic.CodeGDaramad, 1, 1)
+                Dim seen = ClickThrough(w.Item("ثبتفیشToolStripMenuItem"),
+                    Sub(f)
+                        CType(Member(f, "Tdate"), ToolStripTextBox).Text = set_data.date_roze
+                        TypeIn(f, "TMab", "800000")
+                        TypeIn(f, "TvarizKonande", "حسن رضایی")
+                        Key(Ctl(Of Control)(f, "TIdBank"), Keys.F1)
+                        Key(Ctl(Of Control)(f, "TIdBank"), Keys.Enter)
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"),
+                    Sub(d)
+                        Dim grid = Ctl(Of DataGridView)(d, "DataGridView1")
+                        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(1).Value & "") = modPublic.CodeGDaramad & "01001").Cells(0)
+                        Typing(grid, "800000")
+                        Press(d, "ToolStripButton1")
+                    End Sub)
+                Dim id As String = Query("select Id from Fish where salmali=@y and code_dy='0'", args:={"@y", y}).Rows(0)(0).ToString()
+                seen.AddRange(ClickThrough(w.Item("ثبتفیشToolStripMenuItem"),
+                    Sub(f)
+                        CType(Member(f, "TId"), ToolStripTextBox).Text = id
+                        Press(f, "EditeBtn")
+                        Raise(Ctl(Of Control)(f, "TMab"), "OnLeave", EventArgs.Empty)
+                        Press(f, "SaveToolStripButton")
+                    End Sub))
+                Dim shares = Query("select mablag_chek from FishDaramad where salmali=@y and code_dy='0' and id=@id", args:={"@y", y, "@id", id})
+                Assert.True(shares.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal(800000, Val(shares.Rows(0)(0).ToString()))
+            End Using
+        Finally
+            set_narmafzar.system_daramad = False
+        End Try
+    End Sub
 End Class
