@@ -319,6 +319,34 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' Cashing (نقد) with "انتخاب نشده" (the cheques not yet ticked) lists a due cheque at the cashbox
+    ' once, as cashing books it, not a second time as a deposit would.
+    <Fact>
+    Public Sub ChequesNotTickedForCashingListADueChequeOnce()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01")
+                Dim listed As Integer = -1
+                seen.AddRange(ClickThrough(w.Item("نقدToolStripMenuItem"),
+                    Sub(f)
+                        Ctl(Of RadioButton)(f, "r1").Checked = True
+                        Key(Ctl(Of Control)(f, "t4"), Keys.F1)
+                        Press(f, "ButtonX1")
+                        Ctl(Of ComboBox)(f, "c1").SelectedIndex = 2
+                        Press(f, "ButtonX1")
+                        listed = Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Count(Function(r) Trim(r.Cells(2).Value & "") = "123456")
+                    End Sub,
+                    Sub(p) Picking(p, "111002001")))
+                Assert.True(listed = 1, listed & ": " & String.Join(" / ", seen))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' Returning (عودت) a cheque at the cashbox to its payer: with "عودت سند" (r1) ticked, the cheque
     ' ticked in the returnable cheques is returned and Save reverses its cashbox pair.
     <Fact>
