@@ -9,8 +9,9 @@ Partial Public Class Form_Kh_Vosol1
     ''' <summary>
     ''' Validates the form before a cheque collection is saved. For every ticked row it also links
     ''' both of the row's accounts to their subgroup and flags the matching account level. It
-    ''' returns False if the date or cheque check fails, and True once all rows are processed. Both
-    ''' checks run before any database write, so a False return leaves the tables unchanged.
+    ''' returns False if the date or cheque check fails or a link insert fails (its error is shown),
+    ''' and True once all rows are processed. Both checks run before any database write, so their
+    ''' False return leaves the tables unchanged.
     ''' </summary>
     Private Function sabt_ereor() As Boolean
         ' Default result. Every Exit Function below returns False.
@@ -71,9 +72,8 @@ Partial Public Class Form_Kh_Vosol1
                             cmd1.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                             cmd1.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(i).Cells(23).Value.ToString))
                             ' The flag updates sit after ExecuteNonQuery inside the Try, so they
-                            ' run only if the insert succeeded. A failed insert is caught and
-                            ' ignored, and this account gets no flag update while the function
-                            ' still returns True.
+                            ' run only if the insert succeeded. A failed insert is shown, this
+                            ' account gets no flag update and the function returns False.
                             Try
                                 cmd1.ExecuteNonQuery()
 
@@ -97,6 +97,8 @@ Partial Public Class Form_Kh_Vosol1
                                     objDbfunctions.FunQry(" update tafsili_hasab2 set noe_vabaste='1' where code_k='" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & "'and code_g='" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & "'and code_m='" & Val(DataGridView1.Rows(i).Cells(19).Value.ToString) & "' and code_t='" & Val(DataGridView1.Rows(i).Cells(20).Value.ToString) & "' and code_t2='" & Val(DataGridView1.Rows(i).Cells(21).Value.ToString) & "'and salmali=" & Val(set_data.id_salmali) & "and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", DataType.DataTable)
                                 End If
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Function
                             End Try
 
                         Else
@@ -163,7 +165,7 @@ Partial Public Class Form_Kh_Vosol1
                             cmd2.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                             cmd2.Parameters.AddWithValue("@code_zirgroh", Val(DataGridView1.Rows(i).Cells(30).Value.ToString))
                             ' As above, the flags are set only if this insert succeeded, and a
-                            ' failure is ignored.
+                            ' failure is shown and returns False.
                             Try
                                 cmd2.ExecuteNonQuery()
 
@@ -185,6 +187,8 @@ Partial Public Class Form_Kh_Vosol1
 
                                 End If
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Function
                             End Try
 
                         Else
@@ -221,7 +225,7 @@ Partial Public Class Form_Kh_Vosol1
             Next
         End If
 
-        ' Reached only when both checks passed. Nothing inside the loop changes the result.
+        ' Reached only when both checks passed and every link insert succeeded.
         sabt_ereor = True
 
 
