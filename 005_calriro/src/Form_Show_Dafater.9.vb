@@ -20,6 +20,7 @@ Partial Public Class Form_Show_Dafater
         s4 = ""
         s5 = ""
         s6 = ""
+        s7 = ""
         s_m_code = ""
         s_m_date = ""
         datefilter = False
