@@ -81,6 +81,7 @@ Partial Public Class Form_Show_Dafater
         Catch ex As Exception
 
             set_data.id_salmali = oldid
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
     End Sub
