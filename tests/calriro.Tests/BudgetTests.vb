@@ -79,6 +79,31 @@ Public Class BudgetTests
         End Using
     End Sub
 
+    ' A registered budget stays locked when its part is chosen again: zeroing it is refused and the amount kept.
+    <Fact>
+    Public Sub RegisteredBudgetIsNotZeroedWhenItsPartIsChosenAgain()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            ClearBudget(y)
+            Account(y, "عوارض ساختمانی", 7, 1, 1, 1)
+            Exec("insert into boje (salmali,code_g,code_k,code_m,code_t,code_t2,mab_m,mab_af,mab_ka,code_h,code_a,code_sh,code_b,code_da,code_dy) values (@y,7,1,1,1,0,0,0,0,'701001001','0','0','0','0','0')", args:={"@y", y})
+            Dim seen = ClickThrough(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
+                Sub(f)
+                    Dim combo = Ctl(Of Control)(f, "ComboBoxEx1")
+                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    g.CurrentCell = g.Rows(0).Cells(2)
+                    Typing(g, "5000000")
+                    Press(f, "SaveToolStripButton")
+                    combo.Text = CType(Member(f, "ComboItem2"), Object).Text
+                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    Press(f, "ToolStripButton3")
+                End Sub)
+            Dim line = Query("select mab_m from boje where salmali=@y and code_g=7 and code_dy='0'", args:={"@y", y})
+            Assert.True(5000000D = CDec(line.Rows(0)(0)), line.Rows(0)(0).ToString() & " " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
     ' A company's (NoeMali 2) proposed revenue and current expense open in their forms
     ' (Form_Budget_Pishnahadi_Daramad11a, _Hazine_Jari11), and a typed proposal is kept.
     <Fact>
