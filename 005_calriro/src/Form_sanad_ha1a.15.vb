@@ -113,8 +113,8 @@ Partial Public Class Form_sanad_ha1a
                 Form_Morore_Daste_Cheka.code_t2 = Val(Me.DataGridView1.CurrentRow.Cells(16).Value.ToString())
                 Form_Morore_Daste_Cheka.TextBox1.Text = Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString())
                 Dim dd As New DataTable
-                ' Column 1 holds the account code. If it is not found, TextBox2 keeps whatever the
-                ' shared form last held.
+                ' Column 1 holds the account code. If it is not found, TextBox2 stays empty, as the
+                ' form is disposed after each review.
                 dd = objDbfunctions.FunQry(" select name_m from code_hasab where code_h='" & SqlText(Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString())) & "' and salmali=" & set_data.id_salmali.ToString() & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
                 If dd.Rows.Count > 0 Then
                     Form_Morore_Daste_Cheka.TextBox2.Text = Trim(dd.Rows(0).Item(0).ToString())
@@ -147,6 +147,7 @@ Partial Public Class Form_sanad_ha1a
             Form_Morore_Daste_Cheka.TextBox2.Text = ""
         End Try
         Form_Morore_Daste_Cheka.ShowDialog()
+        Form_Morore_Daste_Cheka.Dispose()
     End Sub
 
     ''' <summary>
