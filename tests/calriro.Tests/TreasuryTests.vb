@@ -116,6 +116,26 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' A payment number typed digit by digit (7, then 70) with no payment under it is held by no one
+    ' once the window is left: no FrmFlag row keeps 7 shown to another user as open.
+    <Fact>
+    Public Sub PaymentNumberWithoutAPaymentIsNotLeftHeld()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Exec("delete from pardakht1 where salmali=@y and code_dy='0'", args:={"@y", set_data.id_salmali})
+                Dim seen = ClickThrough(w.Item("انتخابشرکتToolStripMenuItem"),
+                    Sub(f)
+                        TypeIn(f, "t1", "7")
+                        TypeIn(f, "t1", "70")
+                    End Sub)
+                Assert.True(Query("select * from FrmFlag where FrmName='Form_Kh_Pardakht1' and code=7", sys:=True).Rows.Count = 0, String.Join(" / ", seen))
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' Payments by cheque: a cash payment is saved; after New the next one, partly by cheque (the grid's
     ' new row, its amount, number and date typed), is saved too, its cheque left on the payable (debit
     ' recipient, credit "اسناد پرداختنی"). The payment cheques' operations window (پاس), loaded, lists the
