@@ -551,7 +551,7 @@ Public Class Form_Morore_Daste_Cheka
                 data_show()
             End If
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا چک مورد نظر را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 
