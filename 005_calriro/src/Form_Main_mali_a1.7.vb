@@ -40,7 +40,7 @@ Partial Public Class Form_Main_mali_a1
             ' organisation and id_salmali, not only the row inserted above. So an entry that
             ' already existed before this call also gets 35080 in code_h and code_boje. For the
             ' row inserted above it changes nothing, because that row already carries 35080.
-            objDbfunctions.funQry(" update  tafsili_hasab set code_h ='35080' ,code_boje ='35080' where code_g=7 and code_k=3 and code_m=5 and code_t=8  and code_a=" & set_data.code_a & "   and code_b=" & set_data.code_b & "   and code_sh=" & set_data.code_sh & "   and code_da=" & set_data.code_da & "   and code_dy=" & set_data.code_dy & "   and salmali=" & set_data.id_salmali & "   ", ClsFunction.DataType.DataTable)
+            objDbfunctions.funQry(" update  tafsili_hasab set code_h ='35080' ,code_boje ='35080' where code_g=7 and code_k=3 and code_m=5 and code_t=8  and code_a='" & set_data.code_a & "'   and code_b='" & set_data.code_b & "'   and code_sh='" & set_data.code_sh & "'   and code_da='" & set_data.code_da & "'   and code_dy='" & set_data.code_dy & "'   and salmali=" & set_data.id_salmali & "   ", ClsFunction.DataType.DataTable)
 
         End If
         If set_narmafzar.NoeMali = 1 And set_data.salmali = 1401 Then
