@@ -434,7 +434,7 @@ Public Class Form_Morore_Daste_Chek
                 End If
             End If
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا چک مورد نظر را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -468,7 +468,7 @@ Public Class Form_Morore_Daste_Chek
                 End If
             End If
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "خطا لطفا چک مورد نظر را انتخاب نمایید ", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
