@@ -1142,6 +1142,36 @@ Public Class TreasuryTests
         End Using
     End Sub
 
+    ' A cheque voided (ابطال) in the cheque-book review (دفتر چک) is voided in the open year; the
+    ' same leaf of the book kept in the next year stays unused.
+    <Fact>
+    Public Sub ChequeVoidedInTheReviewIsVoidedInItsYearOnly()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Dim org As String = " and code_a='0' and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'"
+            Dim clear As String = "delete from dasta_chek where salmali in (@y,@n)" & org & "; delete from moror_dasta_chek where salmali in (@y,@n)" & org
+            Exec(clear, args:={"@y", y, "@n", y + 1})
+            Account(y, "بانک ملی جاری", 1, 11, 2, 1)
+            For Each c In {y, y + 1}
+                Exec("insert into dasta_chek(salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,tadad,code_t2,code_a,code_sh,code_b,code_da,code_dy) values(@y,1,11,2,1,'111002001',N'بانک ملی جاری',7,N'دسته هفتم',1,0,'0','0','0','0','0')", args:={"@y", c})
+                Exec("insert into moror_dasta_chek(salmali,code_hb,name_hb,code_gb,code_kb,code_mb,code_tb,code_t2b,code_d,name_d,sh_chek,r,vazeat,code_a,code_sh,code_b,code_da,code_dy) values(@y,'111002001',N'بانک ملی جاری',1,11,2,1,0,7,N'دسته هفتم','100201',1,'0','0','0','0','0','0')", args:={"@y", c})
+            Next
+            Dim seen = ClickThrough(w.Item("ButtonItem47"),
+                Sub(f)
+                    Key(Ctl(Of Control)(f, "TextBox1"), Keys.F1)
+                    Key(Ctl(Of Control)(f, "TextBox3"), Keys.F1)
+                    Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                    g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(r) Bound(r, "sh_chek") = "100201").Cells(2)
+                    Press(f, "ButtonX2")
+                End Sub,
+                Sub(p) Picking(p, "111002001"),
+                Sub(b) Choose(Ctl(Of DataGridView)(b, "DataGridView1"), Function(r) Bound(r, "code_dasta") = "7"))
+            Dim states = Query("select vazeatd from moror_dasta_chek where salmali in (@y,@n) and sh_chek='100201'" & org & " order by salmali", args:={"@y", y, "@n", y + 1}).Rows.Cast(Of DataRow).Select(Function(r) Val(r(0) & "")).ToArray()
+            Exec(clear, args:={"@y", y, "@n", y + 1})
+            Assert.True({2.0, 0.0}.SequenceEqual(states), String.Join(",", states) & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
+
     ' A taxpayer sheet opened again by its number (typed into the number box after New) is not the
     ' sheet this window made: Enter in its description is refused as opened by another user, and
     ' the description it was saved with stays.
