@@ -314,12 +314,6 @@ Partial Public Class Form_Kh_Daramad1
     End Function
     Private Sub t1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t1.Leave
 
-        ' insert() runs before the open-by-another-user check whenever t1 is not blank, so it runs
-        ' even when the check then fails.
-        If Trim(t1.Text) <> "" Then
-            insert()
-        End If
-
         If test_shabake() = False Then
             Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             ' Focus goes back to t1 so the user must change the code before moving on.
@@ -327,6 +321,10 @@ Partial Public Class Form_Kh_Daramad1
             Exit Sub
         Else
 
+        End If
+
+        If Trim(t1.Text) <> "" Then
+            insert()
         End If
 
     End Sub

@@ -176,16 +176,17 @@ Partial Public Class Form_Kh_Nagd
         print(0, 0, 0, 0, 0, 0)
     End Sub
     ''' <summary>
-    ''' insert runs before the open-by-another-user check, so the warning does not stop it. On a
-    ''' conflict, focus goes back to t1.
+    ''' On a conflict with another user's open document, focus goes back to t1 and nothing is
+    ''' inserted; otherwise insert runs.
     ''' </summary>
     Private Sub t1_Leave(sender As Object, e As EventArgs) Handles t1.Leave
-        If Trim(t1.Text) <> "" Then
-            insert()
-        End If
         If Not test_shabake() Then
             Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
+            Exit Sub
+        End If
+        If Trim(t1.Text) <> "" Then
+            insert()
         End If
     End Sub
     ''' <summary>

@@ -259,11 +259,6 @@ Partial Public Class Form_Kh_Pardakht1
         Return k
     End Function
     Private Sub t1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t1.Leave
-        If Not Trim(t1.Text) = "" Then
-            ' insert runs before the lock check, so it has already run when the warning appears.
-            Call insert()
-        End If
-
         If Not test_shabake() Then
             Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, _
   MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, _
@@ -275,6 +270,9 @@ Partial Public Class Form_Kh_Pardakht1
 
         End If
 
+        If Not Trim(t1.Text) = "" Then
+            Call insert()
+        End If
 
     End Sub
 

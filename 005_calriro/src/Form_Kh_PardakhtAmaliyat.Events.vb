@@ -87,14 +87,15 @@ Partial Public Class Form_Kh_PardakhtAmaliyat
     End Sub
 
     ''' <summary>
-    ''' Leaving a typed document number creates it if new, then warns when another user holds it,
-    ''' as t1_Leave on Form_Kh_Nagd.
+    ''' Leaving a typed document number warns when another user holds it; otherwise it creates
+    ''' the document if new.
     ''' </summary>
     Private Sub t1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.Leave
-        If Trim(t1.Text) <> "" Then insert()
         If Not test_shabake() Then
             Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             t1.Focus()
+            Exit Sub
         End If
+        If Trim(t1.Text) <> "" Then insert()
     End Sub
 End Class
