@@ -39,6 +39,30 @@ Partial Public Class ClsFunction
         Return Opened(Fensaro.set_data.con_Sys)
     End Function
 
+    ''' <summary>
+    ''' The keys of a FrmFlag lock row, for FlagQuery: the form, the signed-in user, the record, the
+    ''' fiscal year and the organisation codes.
+    ''' </summary>
+    Public Const FlagKeys As String = " FrmName=@frm and CodeKarbar=@karbar and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+
+    ''' <summary>
+    ''' Runs a FrmFlag statement (system database) for record code of form frm and the signed-in
+    ''' user, with the parameters that FlagKeys names.
+    ''' </summary>
+    Public Shared Sub FlagQuery(ByVal sql As String, ByVal frm As String, ByVal code As String)
+        Dim cmd As New SqlCommand(sql, setconsys())
+        cmd.Parameters.AddWithValue("@frm", frm)
+        cmd.Parameters.AddWithValue("@karbar", Val(set_data.code))
+        cmd.Parameters.AddWithValue("@code", Val(code))
+        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
+        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
+        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
+        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
+        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
+        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
+        cmd.ExecuteNonQuery()
+    End Sub
+
     ''' <summary>The attachment (image) database.</summary>
     Public Shared Function setconImage() As SqlConnection
         Return Opened(Fensaro.set_data.conImage)

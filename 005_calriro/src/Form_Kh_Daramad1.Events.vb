@@ -57,40 +57,22 @@ Partial Public Class Form_Kh_Daramad1
     End Sub
 
     ''' <summary>
-    ''' Runs a FrmFlag statement (system database) for slip code of this form and user.
-    ''' </summary>
-    Private Sub DaramadFlag(ByVal sql As String, ByVal code As String)
-        Dim cmd As New SqlCommand(sql, ClsFunction.setconsys())
-        cmd.Parameters.AddWithValue("@frm", Name.Trim)
-        cmd.Parameters.AddWithValue("@karbar", Val(set_data.code))
-        cmd.Parameters.AddWithValue("@code", Val(code))
-        cmd.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
-        cmd.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-        cmd.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-        cmd.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-        cmd.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-        cmd.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-        cmd.ExecuteNonQuery()
-    End Sub
-
-    ''' <summary>
     ''' A new slip number: the slip held so far (TextBox22) is let go (falag 0, FrmFlag row), the
     ''' new one is marked open unless another user holds it, and its voucher (t4), accounts and
     ''' lines are shown; an unknown number starts an empty slip dated today.
     ''' </summary>
     Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
-        Const FlagKeys As String = " FrmName=@frm and CodeKarbar=@karbar and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
         Try
             If Trim(t1.Text) <> Trim(TextBox22.Text) AndAlso Trim(TextBox22.Text) <> "" Then
                 Dim up As New SqlCommand("update daramad1 set falag='0' where code_d=@code_d and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
                 AddFormParameters(up, CStr(Val(TextBox22.Text)))
                 up.ExecuteNonQuery()
-                DaramadFlag("delete from FrmFlag where" & FlagKeys, TextBox22.Text)
+                ClsFunction.FlagQuery("delete from FrmFlag where" & FlagKeys, Name.Trim, TextBox22.Text)
                 TextBox22.Clear()
             End If
             Dim found As Boolean = False
             If Val(t1.Text) > 0 AndAlso test_shabake() Then
-                DaramadFlag("if not exists (select 1 from FrmFlag where" & FlagKeys & ") insert into FrmFlag(CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy) values(@karbar, @frm, @code, @salmali, @code_a, @code_sh, @code_b, @code_da, @code_dy)", t1.Text)
+                ClsFunction.FlagQuery("if not exists (select 1 from FrmFlag where" & FlagKeys & ") insert into FrmFlag(CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy) values(@karbar, @frm, @code, @salmali, @code_a, @code_sh, @code_b, @code_da, @code_dy)", Name.Trim, t1.Text)
                 Dim sel As New SqlCommand("SELECT * FROM daramad1 where code_d=@code_d and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon())
                 AddFormParameters(sel, CStr(Val(t1.Text)))
                 Dim dt As New DataTable

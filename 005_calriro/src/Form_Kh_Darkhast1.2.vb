@@ -89,16 +89,7 @@ Partial Public Class Form_Kh_Darkhast1
         Else
 
 
-            Dim del As New SqlCommand("delete from FrmFlag where CodeKarbar=@CodeKarbar and FrmName=@FrmName and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
-            del.Parameters.AddWithValue("@CodeKarbar", If(code, ""))
-            del.Parameters.AddWithValue("@FrmName", Name.Trim())
-            del.Parameters.AddWithValue("@salmali", id_salmali)
-            del.Parameters.AddWithValue("@code_a", If(code_a, ""))
-            del.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
-            del.Parameters.AddWithValue("@code_b", If(code_b, ""))
-            del.Parameters.AddWithValue("@code_da", If(code_da, ""))
-            del.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
-            del.ExecuteNonQuery()
+            ClsFunction.FlagQuery("delete from FrmFlag where FrmName=@frm and CodeKarbar=@karbar and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", Me.Name.Trim, "")
             If Val(t1.Text) > 0 Then
                 objDbfunctions.FunQry_sys(" insert into FrmFlag (  CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy)values('" & code & "','" & Name.Trim() & "','" & t1.Text.Trim().Replace("'", "''") & "','" & id_salmali & "','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "')", ClsFunction.DataType.DataTable)
             End If

@@ -148,17 +148,7 @@ Partial Public Class Form_Kh_Nagd
     End Sub
     Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
         If flagCodeLocked <> "" AndAlso Trim(t1.Text) <> flagCodeLocked Then
-            Dim unlock As New SqlCommand("delete from FrmFlag where FrmName=@FrmName and CodeKarbar=@CodeKarbar and code=@code and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setconsys())
-            unlock.Parameters.AddWithValue("@FrmName", Me.Name.Trim)
-            unlock.Parameters.AddWithValue("@CodeKarbar", set_data.code)
-            unlock.Parameters.AddWithValue("@code", flagCodeLocked)
-            unlock.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-            unlock.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-            unlock.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-            unlock.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-            unlock.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-            unlock.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-            unlock.ExecuteNonQuery()
+            ClsFunction.FlagQuery("delete from FrmFlag where" & FlagKeys, Me.Name.Trim, flagCodeLocked)
             flagCodeLocked = ""
         End If
         If Trim(t1.Text) <> Trim(TextBox22.Text) Then

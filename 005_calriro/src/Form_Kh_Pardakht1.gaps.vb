@@ -136,17 +136,7 @@ Partial Public Class Form_Kh_Pardakht1
             If Trim(t1.Text) = "" Then t1.Text = code_d
             TextBox22.Text = t1.Text
             ' The new payment is held, as one that t1_TextChanged loads is.
-            Dim flag As New SqlCommand("insert into FrmFlag(CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy) values(@karbar, @frm, @code, @salmali, @code_a, @code_sh, @code_b, @code_da, @code_dy)", ClsFunction.setconsys())
-            flag.Parameters.AddWithValue("@karbar", set_data.code)
-            flag.Parameters.AddWithValue("@frm", Me.Name.Trim)
-            flag.Parameters.AddWithValue("@code", t1.Text.Trim)
-            flag.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-            flag.Parameters.AddWithValue("@code_a", If(set_data.code_a, ""))
-            flag.Parameters.AddWithValue("@code_sh", If(set_data.code_sh, ""))
-            flag.Parameters.AddWithValue("@code_b", If(set_data.code_b, ""))
-            flag.Parameters.AddWithValue("@code_da", If(set_data.code_da, ""))
-            flag.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
-            flag.ExecuteNonQuery()
+            ClsFunction.FlagQuery("insert into FrmFlag(CodeKarbar, FrmName, code, salmali, code_a, code_sh, code_b, code_da, code_dy) values(@karbar, @frm, @code, @salmali, @code_a, @code_sh, @code_b, @code_da, @code_dy)", Me.Name.Trim, t1.Text)
         Catch ex As Exception
         End Try
     End Sub
