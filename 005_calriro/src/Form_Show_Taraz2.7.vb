@@ -96,6 +96,9 @@ Partial Public Class Form_Show_Taraz2
             ' ShowDialog blocks until the viewer is closed. Only after that does the next
             ' visible-form check run.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
         If Form_Taraze_Moein.Visible Then
 
