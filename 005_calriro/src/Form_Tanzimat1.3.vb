@@ -349,8 +349,6 @@ Partial Public Class Form_Tanzimat1
         Catch ex As Exception
         End Try
 
-        objDbfunctions.funNonQry("insert into  sharcat  (sal,count)values(@sal,@count) ")
-
         dg_shercat_show()
 
 
