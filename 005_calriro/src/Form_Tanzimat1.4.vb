@@ -271,10 +271,11 @@ Partial Public Class Form_Tanzimat1
         Cmd6.CommandText = " update shercat set Ersal=@Ersal   "
         Cmd6.CommandType = CommandType.Text
         Cmd6.Parameters.AddWithValue("@Ersal", byte_arry)
-        ' A failed update is swallowed, so the user sees no message when the flag is not saved.
+        ' A failed update is reported to the user with the error message.
         Try
             Cmd6.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
     Private Sub c9_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c9.KeyUp
@@ -317,6 +318,7 @@ Partial Public Class Form_Tanzimat1
         Try
             Cmd6.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
     ''' <summary>
@@ -354,12 +356,12 @@ Partial Public Class Form_Tanzimat1
         Cmd2.Parameters.AddWithValue("@SortListBank", ComboBox8.SelectedIndex)
         AddCodeParameters(Cmd2)
         Cmd2.CommandType = CommandType.Text
-        ' Errors from this update are swallowed, so a failed save leaves the old sort order with
-        ' no message.
+        ' Errors from this update are shown to the user, since a failed save leaves the old sort
+        ' order.
         Try
             Cmd2.ExecuteNonQuery()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
     ''' <summary>
