@@ -313,11 +313,11 @@ Partial Public Class Form_Tanzimat1
 
         cmd6.Parameters.AddWithValue("@chap", chk4)
         cmd6.CommandType = CommandType.Text
-        ' Any failure of this one update is swallowed, so chap keeps its old value without notice
-        ' and the remaining updates still run.
+        ' Any failure of this one update is passed on, so the remaining updates do not run.
         Try
             cmd6.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         End Try
 
         Dim cmd7 As New SqlCommand
@@ -602,8 +602,7 @@ Partial Public Class Form_Tanzimat1
     End Sub
 
     ''' <summary>
-    ''' Errors from this update are swallowed, so a failed save leaves sabtdaramad unchanged and the
-    ''' user is not told.
+    ''' Errors from this update are passed on, so a failed save of sabtdaramad is not silent.
     ''' </summary>
     Private Sub CheckBox13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox13.Click
 
@@ -619,7 +618,7 @@ Partial Public Class Form_Tanzimat1
         Try
             cmdup.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 End Class
