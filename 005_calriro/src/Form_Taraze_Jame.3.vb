@@ -77,7 +77,7 @@ Partial Public Class Form_Taraze_Jame
     Private Sub t10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t510.KeyDown
         If e.KeyCode = Keys.F1 And Trim(t54.Text) <> "" Then
             Form_Entekhabe_Hesab_koli.noe_frm = "Form_taraz_j_g_v2"
-            If set_narmafzar.NoeMali = 1 And set_data.salmali > 1399 And g1 = 8 Then
+            If set_narmafzar.NoeMali = 1 And set_data.salmali > 1399 And g2 = 8 Then
                 Form_Entekhabe_Hesab_koli.shart_taraz_jam = " and   code_groh='8' "
             Else
                 Form_Entekhabe_Hesab_koli.shart_taraz_jam = " and code_g='" & g2 & "' and code_k='" & k2 & "'and code_m='" & m2 & "' and code_t='" & tr2 & "' and code_t2='" & tr22 & "'"
@@ -126,7 +126,7 @@ Partial Public Class Form_Taraze_Jame
         If e.KeyCode = Keys.F1 And Trim(t510.Text) <> "" Then
             Form_Entekhabe_Hesab_koli.noe_frm = "Form_taraz_j_z_v2"
 
-            If set_narmafzar.NoeMali = 1 And set_data.salmali > 1399 And g1 = 8 Then
+            If set_narmafzar.NoeMali = 1 And set_data.salmali > 1399 And g2 = 8 Then
                 Form_Entekhabe_Hesab_koli.shart_taraz_jam = " and   code_groh='8' "
             Else
                 Form_Entekhabe_Hesab_koli.shart_taraz_jam = " and code_g='" & g2 & "' and code_k='" & k2 & "'and code_m='" & m2 & "' and code_t='" & tr2 & "' and code_t2='" & tr22 & "' and code_groh='" & gv2 & "'  and code_m1=0  "
