@@ -162,6 +162,7 @@ Public Class Form_Taraze_Kol
         ' If the index actually changes, ComboBox4_SelectedIndexChanged rebuilds ComboBox2's item
         ' list after its text was set above.
         ComboBox4.SelectedIndex = 0
+        ComboBox2.Text = Trim(ComboBox2.Items.Item(3))
         Me.TextBox5.Focus()
     End Sub
     Private Sub Form_Taraze_Kol_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -171,12 +172,13 @@ Public Class Form_Taraze_Kol
     End Sub
 
     Private Sub TextBox9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox9.TextChanged
-        If Replace(TextBox9.Text, ",", "") <> "" Then
+        Dim amount As Decimal
+        If Decimal.TryParse(Replace(TextBox9.Text, ",", ""), amount) Then
             ' Worked example: "1234567" becomes "1,234,567". With only # placeholders, a zero
             ' formats to an empty string, so typing "0" blanks the box. Assigning Text raises
             ' TextChanged again, and the second pass yields the same string. The caret is moved to
             ' the end because replacing Text resets it.
-            TextBox9.Text = Format(CDec(Replace(TextBox9.Text, ",", "")), "###,###,###,###,###,###,###,###")
+            TextBox9.Text = Format(amount, "###,###,###,###,###,###,###,###")
             TextBox9.SelectionStart = Len(TextBox9.Text)
         End If
         ' The upper amount mirrors the lower one after formatting, so a lone lower bound means an
@@ -186,8 +188,9 @@ Public Class Form_Taraze_Kol
     End Sub
 
     Private Sub TextBox10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox10.TextChanged
-        If Replace(TextBox10.Text, ",", "") <> "" Then
-            TextBox10.Text = Format(CDec(Replace(TextBox10.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        Dim amount As Decimal
+        If Decimal.TryParse(Replace(TextBox10.Text, ",", ""), amount) Then
+            TextBox10.Text = Format(amount, "###,###,###,###,###,###,###,###")
             TextBox10.SelectionStart = Len(TextBox10.Text)
         End If
 
@@ -545,18 +548,18 @@ Public Class Form_Taraze_Kol
             End If
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(1)) Then
             Form_Show_Taraz2.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz2.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz2.DataGridView1, "")
             End If
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(2)) Then
             Form_Show_Taraz6.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz6.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz6.DataGridView1, "")
             End If
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(3)) Then
             Form_Show_Taraz8.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz8.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz8.DataGridView1, "")
             End If
         Else
         End If
