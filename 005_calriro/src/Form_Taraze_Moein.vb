@@ -149,8 +149,10 @@ Public Class Form_Taraze_Moein
         TextBox8.Clear()
 
 
-        ' Clearing TextBox9 also clears TextBox10 through TextBox9_TextChanged's empty branch.
+        ' Clearing TextBox9 also clears TextBox10 through TextBox9_TextChanged's empty branch, but
+        ' an already empty TextBox9 raises no TextChanged, so TextBox10 is cleared here as well.
         TextBox9.Clear()
+        TextBox10.Clear()
         TextBox5.Focus()
         Try
             ComboBox2.Text = Trim(ComboBox2.Items.Item(3))
@@ -599,20 +601,20 @@ Public Class Form_Taraze_Moein
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(1)) Then
 
             Form_Show_Taraz2.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz2.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz2.DataGridView1, "")
             End If
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(2)) Then
 
             Form_Show_Taraz6.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz6.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz6.DataGridView1, "")
             End If
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items.Item(3)) Then
 
             Form_Show_Taraz8.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then
-                ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz8.DataGridView1.Rows.Count > 0 Then
+                ClsFunction.ExportToExcelKoli(Form_Show_Taraz8.DataGridView1, "")
             End If
 
         Else
