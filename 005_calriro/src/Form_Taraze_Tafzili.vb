@@ -569,7 +569,7 @@ Public Class Form_Taraze_Tafzili
 
     Private Sub ComboBox1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyUp
         If e.KeyCode = Keys.Delete Then
-            ComboBox4.Text = Trim(ComboBox4.Items(0))
+            ComboBox1.Text = Trim(ComboBox1.Items(0))
         End If
         If e.KeyCode = Keys.F6 Then
             If Trim(ComboBox4.Text) = Trim(ComboBox4.Items(1)) Then Form_Show_Taraz2.print()
