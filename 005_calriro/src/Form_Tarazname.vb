@@ -104,6 +104,7 @@ Public Class Form_Tarazname
                 DataGridView2.Rows(DataGridView2.Rows.Count - 1).DefaultCellStyle.BackColor = LightCyan
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
