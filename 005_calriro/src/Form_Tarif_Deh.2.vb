@@ -108,7 +108,7 @@ Partial Public Class Form_Tarif_Deh
             ' any Try, so if it throws, the method ends before any dependent data is touched.
             objDbfunctions.FunQry(" update dehyari set sabt='0' where code_a='" + SqlText(TextBox1.Text) + "'  and code_sh='" + SqlText(TextBox3.Text) + "' and code_b='" + SqlText(TextBox5.Text) + "' and code_da='" + SqlText(TextBox7.Text) + "' and code_dy='" + SqlText(TextBox9.Text) + "'", ClsFunction.DataType.DataTable)
             ' One Try covers every delete below. The first exception skips all the deletes after
-            ' it, and the exception is swallowed. No transaction is shown, so rows already deleted
+            ' it, and the exception message is shown. No transaction is shown, so rows already deleted
             ' stay deleted, and sabt is already '0' by this point.
             Try
                 objDbfunctions.FunQryCalriRoRAD(" delete from Budget_Omrani_Vahed where code_a='" + SqlText(TextBox1.Text) + "'  and code_sh='" + SqlText(TextBox3.Text) + "' and code_b='" + SqlText(TextBox5.Text) + "' and code_da='" + SqlText(TextBox7.Text) + "' and code_dy='" + SqlText(TextBox9.Text) + "'", ClsFunction.DataType.DataTable)
@@ -189,16 +189,17 @@ Partial Public Class Form_Tarif_Deh
                                       "  code_dy = '" & SqlText(TextBox1.Text) & "/" & SqlText(TextBox3.Text) & "/" & SqlText(TextBox5.Text) & "/" & SqlText(TextBox7.Text) & "/" & SqlText(TextBox9.Text) & "' ", ClsFunction.DataType.DataTable)
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
             ' This is called even when the delete block above stopped early on an exception.
             Call deletep()
 
             ' Payroll data is removed by the five trimmed codes passed separately. Any failure is
-            ' swallowed into err, so reset still runs.
+            ' caught into err and its message shown, and reset still runs.
             Try
                 Miritor.set_data.DeleteDehyariPay(Trim(TextBox1.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox7.Text), Trim(TextBox9.Text))
             Catch err
+                Pmsgbox.ShowMessage(1, err.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
             ' Reached only on the confirmed path. Every earlier exit skips it.
             Call reset()
