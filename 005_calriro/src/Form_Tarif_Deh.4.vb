@@ -66,6 +66,7 @@ Partial Public Class Form_Tarif_Deh
             TextBox8.Text = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString)
             ' TextBox9 is set after TextBox1, 3, 5 and 7, so its TextChanged handler already sees
             ' the other four codes and can load the record.
+            TextBox9.Text = ""
             TextBox9.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
             NameLatin.Text = Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString)
             ShenaseMaliyati.Text = Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString)
