@@ -303,12 +303,13 @@ Partial Public Class Form_Tarif_Deh
     End Function
 
     ''' <summary>
-    ''' Any exception thrown by entakhab is swallowed here, so a failed selection gives no message.
+    ''' Any exception thrown by entakhab is caught here and its message is shown.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Try
             entakhab()
         Catch ex As Exception
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
