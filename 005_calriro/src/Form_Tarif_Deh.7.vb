@@ -35,7 +35,8 @@ Partial Public Class Form_Tarif_Deh
                 Try
                     adp.Fill(dt1)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
                 If dt1.Rows.Count = 1 AndAlso InStr(Trim(DataGridView1.Rows(i).Cells(0).Value.ToString), "'") = 0 Then
 
