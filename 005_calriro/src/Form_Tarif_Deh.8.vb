@@ -149,6 +149,7 @@ Partial Public Class Form_Tarif_Deh
                 End If
 
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, "تهیه فایل انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
 
             End Try
