@@ -90,7 +90,7 @@ Partial Public Class Form_Tarif_Deh
 
                                         End Try
                                         Dim bin() As Byte
-                                        bin = fs.GetBuffer()
+                                        bin = fs.ToArray()
                                         fs.Close()
                                         Cmd.Parameters.AddWithValue("@arm", bin)
 
@@ -134,12 +134,14 @@ Partial Public Class Form_Tarif_Deh
                                         Cmd.Parameters.AddWithValue("@sh_egtasadi", sh_egtasadi.Text.Trim)
                                         Cmd.Parameters.AddWithValue("@KilidOmomi", KilidOmomi.Text.Trim)
 
-                                        ' Any error from this insert is discarded and the steps
-                                        ' below still run. A failed insert still adds a samat row
-                                        ' and resets the form, with no message to the user.
+                                        ' An error from this insert is shown to the user and stops
+                                        ' the save, so no samat row is added and the form is not
+                                        ' reset.
                                         Try
                                             Cmd.ExecuteNonQuery()
                                         Catch ex As Exception
+                                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                            Exit Sub
                                         End Try
                                         Dim tbl_p As New DataTable
                                         ' The query has no filter and no ORDER BY. The copied
@@ -209,12 +211,15 @@ Partial Public Class Form_Tarif_Deh
                                             Cmd_p.Parameters.AddWithValue("@h_c", 0)
                                         End If
 
-                                        ' Errors from the samat insert are discarded as well.
+                                        ' Errors from the samat insert are shown to the user and
+                                        ' stop the save as well.
                                         Try
                                             Cmd_p.ExecuteNonQuery()
                                         Catch ex As Exception
+                                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                            Exit Sub
                                         End Try
-                                        ' reset() runs whether or not the inserts above succeeded.
+                                        ' reset() runs only after both inserts above succeeded.
                                         reset()
                                     Else
                                         ' A stored sabt of 0 gets a samat row here. The update
@@ -283,6 +288,8 @@ Partial Public Class Form_Tarif_Deh
                                             Try
                                                 Cmd_p.ExecuteNonQuery()
                                             Catch ex As Exception
+                                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                                Exit Sub
                                             End Try
                                         End If
 
@@ -330,7 +337,7 @@ Partial Public Class Form_Tarif_Deh
 
                                         End Try
                                         Dim bin() As Byte
-                                        bin = fs.GetBuffer()
+                                        bin = fs.ToArray()
                                         fs.Close()
                                         Cmd.Parameters.AddWithValue("@arm", bin)
 
@@ -343,11 +350,13 @@ Partial Public Class Form_Tarif_Deh
                                         Cmd.Parameters.AddWithValue("@sabt", 1)
                                         Cmd.Parameters.AddWithValue("@ShowArm", x)
                                         Cmd.Parameters.AddWithValue("@Daraje", ComboBox1.SelectedIndex + 1)
-                                        ' Update errors are discarded too. The payroll calls and
-                                        ' reset() still follow.
+                                        ' Update errors are shown to the user and stop the save
+                                        ' before the payroll calls and reset().
                                         Try
                                             Cmd.ExecuteNonQuery()
                                         Catch ex As Exception
+                                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                            Exit Sub
                                         End Try
                                         Dim tbl As New DataTable
                                         ' SabtPhishfarzPayُDeh runs only when p_gorohe_maliati has
