@@ -106,7 +106,7 @@ Partial Public Class Form_Tarife_Gharardad
             TNamePamankar.Enabled = False
             TextboxX1.Focus()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Public Sub reset()
@@ -157,7 +157,7 @@ Partial Public Class Form_Tarife_Gharardad
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Function
         Else
-
+            chek_date = True
         End If
     End Function
     ''' <summary>
