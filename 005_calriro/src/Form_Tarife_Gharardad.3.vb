@@ -88,8 +88,8 @@ Partial Public Class Form_Tarife_Gharardad
                 cmd0.Parameters.AddWithValue("@Data_sh", Trim(TextboxX4.Text))
                 cmd0.Parameters.AddWithValue("@Data_P", Trim(TextboxX5.Text))
                 ' Thousands separators are removed before conversion, so "1,250,000" becomes
-                ' 1250000. Empty or non-numeric text makes CDec throw before ExecuteNonQuery, and
-                ' nothing is written.
+                ' 1250000. The TextChanged handlers keep each box a formatted number or empty (a
+                ' zero shows empty), and an empty box gives Nothing here, which CDec reads as 0.
                 cmd0.Parameters.AddWithValue("@mab_aval", CDec(Replace(TextboxX6.Text, ",", "")))
                 cmd0.Parameters.AddWithValue("@mab_too", CDec(Replace(TextboxX7.Text, ",", "")))
                 cmd0.Parameters.AddWithValue("@mab_N", CDec(Replace(TextboxX8.Text, ",", "")))
@@ -123,12 +123,13 @@ Partial Public Class Form_Tarife_Gharardad
                 cmd0.Parameters.AddWithValue("@sabt", True)
                 cmd0.Parameters.AddWithValue("@jari_pemankar", Trim(TextboxX18.Text))
 
-                ' Errors from the insert are caught with no message. The form still goes on to
-                ' ne() and db_show().
+                ' Errors from the insert are shown and the save stops before ne() and
+                ' db_show().
                 Try
                     cmd0.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
             Else
@@ -196,12 +197,13 @@ Partial Public Class Form_Tarife_Gharardad
                         cmd3.Parameters.AddWithValue("@sabt", True)
                         cmd3.Parameters.AddWithValue("@jari_pemankar", Trim(TextboxX18.Text))
 
-                        ' As with the insert, an update error is caught silently and the save
-                        ' continues.
+                        ' As with the insert, an update error is shown and the save
+                        ' stops.
                         Try
                             cmd3.ExecuteNonQuery()
                         Catch ex As Exception
-
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                            Exit Sub
                         End Try
 
 
@@ -276,6 +278,8 @@ Partial Public Class Form_Tarife_Gharardad
                 Try
                     cmd005.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
                 ' Re-enables the fields so the reverted agreement can be edited and saved again.
                 ' TNamePamankar stays read-only.
