@@ -214,10 +214,14 @@ Partial Public Class Form_Tarife_Gharardad
     Private Sub TabControl1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.Click
     End Sub
     Private Sub TabItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabItem4.Click
-        Call Pmsgbox.ShowMessage(1, "لطفا قرارداد مورد نظر را انتخاب نمایید", "خطا", _
-                                    MessageBoxButtons.OK, MessageBoxIcon.Error, _
-                                    MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-        db_show()
+        If Val(id_g) = 0 Then
+            Call Pmsgbox.ShowMessage(1, "لطفا قرارداد مورد نظر را انتخاب نمایید", "خطا", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                                        MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            db_show()
+        Else
+            db_show1()
+        End If
     End Sub
 
     Private Sub db_show1()
@@ -288,6 +292,9 @@ Partial Public Class Form_Tarife_Gharardad
 
 
         Catch ex As Exception
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                                        MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -299,6 +306,10 @@ Partial Public Class Form_Tarife_Gharardad
                 TextboxX101.Focus()
             End If
         Catch ex As Exception
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                                        MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         db_show1()
     End Sub
