@@ -211,7 +211,7 @@ Partial Public Class Form_Tarife_Gharardad
             ' Only the statement amount is checked for emptiness before saving.
             If Trim(TextboxX103.Text) = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا مبلغ صورت وضعیت را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextboxX101.Focus()
+                TextboxX103.Focus()
                 Exit Sub
             End If
             Dim dt2 As New DataTable
@@ -243,8 +243,8 @@ Partial Public Class Form_Tarife_Gharardad
                     cmd.Parameters.AddWithValue("@r", Trim(TextBoxX20.Text))
                     cmd.Parameters.AddWithValue("@sanad", Trim(TextboxX101.Text))
                     cmd.Parameters.AddWithValue("@date_sanad", Trim(TextboxX102.Text))
-                    ' Commas are stripped before CDec, which throws on empty text. Every amount
-                    ' box must therefore hold a number by this point. The boxes map to columns out
+                    ' Commas are stripped before CDec; an empty box gives Nothing, which CDec
+                    ' reads as 0. The boxes map to columns out
                     ' of their numeric order (104 pishpardakht, 105 tadil, 107 hosneanjam, 113
                     ' alalhesab), and the update below must keep the same mapping.
                     cmd.Parameters.AddWithValue("@mab_sorat", CDec(Replace(TextboxX103.Text, ",", "")))
@@ -267,10 +267,12 @@ Partial Public Class Form_Tarife_Gharardad
                     cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
                     cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                     cmd.Parameters.AddWithValue("@sabt", True)
-                    ' Insert errors are discarded, and ne1 and db_show1 still run afterwards.
+                    ' Insert errors are shown to the user, and ne1 and db_show1 are then skipped.
                     Try
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 Else
                     ' This guard selects by cod.Text with no r filter. It tests the first column
@@ -311,17 +313,19 @@ Partial Public Class Form_Tarife_Gharardad
                                 .Parameters.AddWithValue("@mab_khales", CDec(Replace(TextboxX115.Text, ",", "")))
                                 .Parameters.AddWithValue("@sharh", Trim(TextboxX116.Text))
                                 .Parameters.AddWithValue("@sabt", True)
-                                ' Update errors are discarded in the same way as insert errors.
+                                ' Update errors are handled in the same way as insert errors.
                                 Try
                                     cmd.ExecuteNonQuery()
                                 Catch ex As Exception
+                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                    Exit Sub
                                 End Try
                             End With
                         End If
                     End If
                 End If
-                ' ne1 runs only after a confirmed save attempt, whether it was an insert or an
-                ' update.
+                ' ne1 runs only after a confirmed save attempt that did not fail, whether it was
+                ' an insert or an update.
                 ne1()
             End If
             db_show1()
