@@ -102,6 +102,9 @@ Partial Public Class Form_Tarife_Gharardad
             Form_gozaresh.CrystalReportViewer1.ReportSource = Report
             ' ShowDialog blocks until the viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            Report.Close()
+            Report.Dispose()
 
         End If
 
