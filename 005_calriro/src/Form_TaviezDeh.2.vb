@@ -83,6 +83,8 @@ Partial Public Class Form_TaviezDeh
                 Try
                     Comm.ExecuteNonQuery()
                 Catch ex As Exception
+                    SplashScreen1.Close()
+                    Throw
                 End Try
             Next
         End If
@@ -1438,22 +1440,29 @@ Partial Public Class Form_TaviezDeh
         CmdCodeMaraz22.Fill(tblDehyari)
         Conbak.ChangeDatabase(Fensaro.set_data.databaseName)
 
+        ' A village whose dehyari row the company database keeps (a deleted village keeps it with
+        ' sabt 0) gets no second row; the update below marks it registered again.
         If tblDehyari.Rows.Count > 0 Then
-            For i = 0 To TblCode.Rows.Count - 1
+            For i = 0 To tblDehyari.Rows.Count - 1
                 SqlCom = New SqlCommand
-                SqlCom.Parameters.AddWithValue("@code_a", Trim(TblCode.Rows(i)("code_a").ToString))
-                SqlCom.Parameters.AddWithValue("@code_sh", Trim(TblCode.Rows(i)("code_sh").ToString))
-                SqlCom.Parameters.AddWithValue("@code_b", Trim(TblCode.Rows(i)("code_b").ToString))
-                SqlCom.Parameters.AddWithValue("@code_da", Trim(TblCode.Rows(i)("code_da").ToString))
-                SqlCom.Parameters.AddWithValue("@code_dy", Trim(TblCode.Rows(i)("code_dy").ToString))
-                SqlCom.Parameters.AddWithValue("@name_dy", Trim(TblCode.Rows(i)("name_dy").ToString))
-                SqlCom.Parameters.AddWithValue("@code_posty", Trim(TblCode.Rows(i)("code_posty").ToString))
-                SqlCom.Parameters.AddWithValue("@tel", Trim(TblCode.Rows(i)("tel").ToString))
-                SqlCom.Parameters.AddWithValue("@fax", Trim(TblCode.Rows(i)("fax").ToString))
-                SqlCom.Parameters.AddWithValue("@adress", Trim(TblCode.Rows(i)("adress").ToString))
-                SqlCom.Parameters.AddWithValue("@arm", TblCode.Rows(i)("arm"))
-                SqlCom.Parameters.AddWithValue("@codeing_p", Trim(TblCode.Rows(i)("codeing_p").ToString))
-                SqlCom.Parameters.AddWithValue("@sabt", TblCode.Rows(i)("sabt"))
+                SqlCom.Connection = ClsFunction.setcon()
+                SqlCom.CommandText = "insert into dehyari " & _
+                            "(code_a, code_sh, code_b, code_da, code_dy, name_dy, code_posty, tel, fax, adress, arm, codeing_p, sabt)" & _
+                             "select @code_a,@code_sh,@code_b,@code_da,@code_dy,@name_dy,@code_posty,@tel,@fax,@adress,@arm,@codeing_p,@sabt" & _
+                             " where not exists (select * from dehyari where code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy)"
+                SqlCom.Parameters.AddWithValue("@code_a", Trim(tblDehyari.Rows(i)("code_a").ToString))
+                SqlCom.Parameters.AddWithValue("@code_sh", Trim(tblDehyari.Rows(i)("code_sh").ToString))
+                SqlCom.Parameters.AddWithValue("@code_b", Trim(tblDehyari.Rows(i)("code_b").ToString))
+                SqlCom.Parameters.AddWithValue("@code_da", Trim(tblDehyari.Rows(i)("code_da").ToString))
+                SqlCom.Parameters.AddWithValue("@code_dy", Trim(tblDehyari.Rows(i)("code_dy").ToString))
+                SqlCom.Parameters.AddWithValue("@name_dy", Trim(tblDehyari.Rows(i)("name_dy").ToString))
+                SqlCom.Parameters.AddWithValue("@code_posty", Trim(tblDehyari.Rows(i)("code_posty").ToString))
+                SqlCom.Parameters.AddWithValue("@tel", Trim(tblDehyari.Rows(i)("tel").ToString))
+                SqlCom.Parameters.AddWithValue("@fax", Trim(tblDehyari.Rows(i)("fax").ToString))
+                SqlCom.Parameters.AddWithValue("@adress", Trim(tblDehyari.Rows(i)("adress").ToString))
+                SqlCom.Parameters.AddWithValue("@arm", tblDehyari.Rows(i)("arm"))
+                SqlCom.Parameters.AddWithValue("@codeing_p", Trim(tblDehyari.Rows(i)("codeing_p").ToString))
+                SqlCom.Parameters.AddWithValue("@sabt", tblDehyari.Rows(i)("sabt"))
 
                 Try
                     SqlCom.ExecuteNonQuery()
@@ -1534,6 +1543,8 @@ Partial Public Class Form_TaviezDeh
         Try
             ExeCode.ExecuteNonQuery()
         Catch ex As Exception
+            SplashScreen1.Close()
+            Throw
         End Try
 
         SplashScreen1.Close()
