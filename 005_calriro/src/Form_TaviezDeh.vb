@@ -22,9 +22,12 @@ Partial Public Class Form_TaviezDeh
         ' until FormClosing switches it back.
         Conbak = Fensaro.set_data.con
         Try
-            ' A failed switch is ignored; the form then stays on the current database.
+            ' If the switch fails, the error is shown and the form closes rather than stay on the current database.
             Conbak.ChangeDatabase("FENSAROAllBak")
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Me.Close()
+            Return
         End Try
 
         Dim defaultCellStyle2 As New DataGridViewCellStyle()
