@@ -249,6 +249,9 @@ Public Class Form_amalkard_karbar
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rapo
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rapo.Close()
+        rapo.Dispose()
     End Sub
     Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
 
