@@ -246,7 +246,10 @@ Public Class Form_bargash_sabt_asnad
                 da.SelectCommand.CommandType = CommandType.Text
                 da.Fill(ds, "sabt")
                 ' Only the first row returned for the voucher number is read; an empty result
-                ' throws here.
+                ' skips the row.
+                If ds.Tables("sabt").Rows.Count = 0 Then
+                    Continue For
+                End If
                 If Val(ds.Tables("sabt").Rows(0).Item(0).ToString) <> 1 Then
                     shariyed = 1
                 Else
