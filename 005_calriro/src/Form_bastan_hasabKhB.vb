@@ -354,7 +354,8 @@ Public Class Form_bastan_hasabKhB
                             Try
                                 cm2.ExecuteNonQuery()
                             Catch ex As Exception
-
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Sub
                             End Try
                         Next
                         ' This sets sabt_g to 1 on every voucher of the year and unit, not only
