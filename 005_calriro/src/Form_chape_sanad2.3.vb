@@ -3,8 +3,8 @@ Partial Public Class Form_chape_sanad2
     Inherits System.Windows.Forms.Form
 
    ''' <summary>
-   ''' The item order is relied on elsewhere: index 0 is the default, index 5 sends Enter to
-   ''' ComboBox6, and index 8 is the monthly layout for every accounting type.
+   ''' The item order is relied on elsewhere: index 0 is the default, and index 8 is the
+   ''' monthly layout for every accounting type.
    ''' </summary>
    Private Sub Form_chape_sanad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ComboBox7.Items.Clear()
@@ -158,14 +158,14 @@ Partial Public Class Form_chape_sanad2
  
 
     Private Sub ComboBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox7.KeyDown
-        ' Enter goes to ComboBox6 only for the layout at index 5. Every other layout goes to the
-        ' print button.
-        If e.KeyCode = Keys.Enter And Not Trim(ComboBox7.Text) = Trim(ComboBox7.Items(5)) Then
+        ' Enter goes to ComboBox6 only while it is shown for a monthly layout. Every other
+        ' layout goes to the print button.
+        If e.KeyCode = Keys.Enter And Not ComboBox6.Visible Then
             ' The toolbar takes focus first so that selecting its button gets keyboard focus.
             Me.ActiveControl = BindingNavigator1
             PrintToolStripButton.Select()
         End If
-        If e.KeyCode = Keys.Enter And Trim(ComboBox7.Text) = Trim(ComboBox7.Items(5)) Then
+        If e.KeyCode = Keys.Enter And ComboBox6.Visible Then
             ComboBox6.Focus()
         End If
     End Sub
