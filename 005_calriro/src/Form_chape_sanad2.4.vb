@@ -105,6 +105,8 @@ Partial Public Class Form_chape_sanad2
                         ' PrintToPrinter takes 1 copy, collated, pages 1 to 100000, which in
                         ' practice prints every page of the voucher.
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
                 Next
             ElseIf Trim(ComboBox7.Text) = Trim(ComboBox7.Items(1)) Then
@@ -135,6 +137,8 @@ Partial Public Class Form_chape_sanad2
 
                     Else
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
 
                 Next
@@ -166,6 +170,8 @@ Partial Public Class Form_chape_sanad2
 
                     Else
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
 
                 Next
@@ -203,6 +209,8 @@ Partial Public Class Form_chape_sanad2
 
                     Else
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
                 Next
             ElseIf Trim(ComboBox7.Text) = Trim(ComboBox7.Items(4)) Then
@@ -248,6 +256,8 @@ Partial Public Class Form_chape_sanad2
                         ' keeps the paper size set in the report.
                         rep_sanad_kol.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
                 Next
             ElseIf Trim(ComboBox7.Text) = Trim(ComboBox7.Items(5)) Then
@@ -287,6 +297,8 @@ Partial Public Class Form_chape_sanad2
                         End If
                     Else
                         rep_sanad_kolr.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kolr.Close()
+                        rep_sanad_kolr.Dispose()
                     End If
                 Next
 
@@ -323,6 +335,8 @@ Partial Public Class Form_chape_sanad2
                         End If
                     Else
                         rep_sanad_kol.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kol.Close()
+                        rep_sanad_kol.Dispose()
                     End If
                 Next
             ElseIf Trim(ComboBox7.Text) = "مطابق با سند عمودی" Then
@@ -351,6 +365,8 @@ Partial Public Class Form_chape_sanad2
                         End If
                     Else
                         rep_sanad_kolr.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kolr.Close()
+                        rep_sanad_kolr.Dispose()
                     End If
                 Next
 
@@ -585,6 +601,8 @@ Partial Public Class Form_chape_sanad2
 
                     Else
                         rep_sanad_kolr.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kolr.Close()
+                        rep_sanad_kolr.Dispose()
                     End If
                 Next
             ElseIf Trim(ComboBox7.Text) = "کلیه سطوح - عمودی - بدون شرح3" Then
@@ -738,6 +756,8 @@ Partial Public Class Form_chape_sanad2
 
                     Else
                         rep_sanad_kolr.PrintToPrinter(1, True, 1, 100000)
+                        rep_sanad_kolr.Close()
+                        rep_sanad_kolr.Dispose()
                     End If
                 Next
 
