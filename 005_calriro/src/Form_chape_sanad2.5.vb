@@ -255,8 +255,8 @@ Partial Public Class Form_chape_sanad2
 
     ''' <summary>
     ''' Builds and previews the voucher report. Vouchers are picked by number range when both number
-    ''' boxes are filled, otherwise by date range. Every error is swallowed by the outer Try, so a
-    ''' failure anywhere ends the method without showing a report or message.
+    ''' boxes are filled, otherwise by date range. An error caught by the outer Try ends the method
+    ''' with an error message and no report.
     ''' </summary>
     Private Sub print2()
 
@@ -312,10 +312,13 @@ Partial Public Class Form_chape_sanad2
 
             End If
             Try
-                ' A failed fill is ignored and leaves chap_samat empty, which ends in the "not
-                ' found" message below.
+                ' A failed fill shows the error and ends the method.
                 newAdapter.Fill(mainRpt.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                newRptDoc.Close()
+                newRptDoc.Dispose()
+                Exit Sub
             End Try
 
 
@@ -403,6 +406,8 @@ Partial Public Class Form_chape_sanad2
             If mainRpt.Tables("chap_sanad").Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "موردی یافت نشد", _
                                  "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                newRptDoc.Close()
+                newRptDoc.Dispose()
                 Exit Sub
             End If
 
@@ -426,7 +431,11 @@ Partial Public Class Form_chape_sanad2
             newRptDoc.SetParameterValue("name_sh", set_data.name_shercat)
             Form_gozaresh.CrystalReportViewer1.ReportSource = newRptDoc
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            newRptDoc.Close()
+            newRptDoc.Dispose()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Finally
 
         End Try
