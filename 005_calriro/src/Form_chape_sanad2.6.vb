@@ -241,6 +241,9 @@ Partial Public Class Form_chape_sanad2
         Form_gozaresh.CrystalReportViewer1.ReportSource = Rpt
         ' Opens as a dialog, so this handler waits until the report window is closed.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        Rpt.Close()
+        Rpt.Dispose()
 
     End Sub
 End Class
