@@ -177,11 +177,16 @@ Public Class Form_darj_sanad_khaliSoratRiz
                 commad_insertDB.Parameters.AddWithValue("@count", Val(TextBox2.Text))
                 commad_insertDB.Parameters.AddWithValue("@code_s", Val(TextBox1.Text).ToString)
                 AddFilterParameters(commad_insertDB)
-                ' If the batch fails, a message is shown, but the log row and the grid refresh
-                ' below still run.
+                ' If the batch fails, it is rolled back, a message is shown, and the log row and
+                ' the grid refresh below are skipped.
+                Dim tran As SqlTransaction = commad_insertDB.Connection.BeginTransaction()
+                commad_insertDB.Transaction = tran
                 Try : commad_insertDB.ExecuteNonQuery()
+                    tran.Commit()
                 Catch ex As Exception
+                    If tran.Connection IsNot Nothing Then tran.Rollback()
                     Pmsgbox.ShowMessage(1, "درج برگه انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 ' Logs the insertion. sh_m_as holds the start sheet and date_m_as holds the count
