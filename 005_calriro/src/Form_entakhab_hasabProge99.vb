@@ -31,11 +31,11 @@ Public Class Form_entakhab_hasabProge99
 
         End If
         sa1 = ""
-        ' Index 1 keeps accounts whose five codes already have a row in
+        ' Outside modes 111 and 112, index 1 keeps accounts whose five codes already have a row in
         ' budje_pishnahadi_hazineomrani for this id_salmali, code_da and code_dy. Index 2 keeps
         ' those without one. Index 0 or -1 adds no condition. Only the index is read, never the
         ' item text.
-        If cm1.SelectedIndex = 1 Then
+        If cm1.SelectedIndex = 1 AndAlso noe <> 111 AndAlso noe <> 112 Then
             sa1 = " and code_m3 in (select code_t2 from budje_pishnahadi_hazineomrani where  a.code_groh=code_g and a.code_m=code_k and  a.code_m1=code_m and  a.code_m2=code_t and  a.code_m3=code_t2 and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  salmali=" & Trim(id_salmali) & " )  "
         End If
         If cm1.SelectedIndex = 2 Then
