@@ -89,7 +89,7 @@ Partial Public Class Form_entakhab_hasab_asli
                 code_t2 = Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString)
 
                 code_h = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
-                name_h = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
+                name_h = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
             End If
 
             If code_g = -1 Then
@@ -207,7 +207,7 @@ Partial Public Class Form_entakhab_hasab_asli
                     Exit Sub
                 End If
 
-                If Form_Kh_Aval_Bank_Bargashti_Sandog1.Visible Then
+                If Form_Kh_Aval_Bank_Bargashti_Sandog1.Visible And noe <> 3 And noe <> 4 And noe <> 5 And noe <> 6 Then
 
                     Dim cmd As SqlCommand = New SqlCommand()
 
@@ -1187,10 +1187,10 @@ Partial Public Class Form_entakhab_hasab_asli
                     cmd.Parameters.AddWithValue("@code_b", If(code_b, ""))
                     cmd.Parameters.AddWithValue("@code_da", If(code_da, ""))
                     cmd.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
-                    cmd.Parameters.AddWithValue("@code_g", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(7).Value.ToString))
-                    cmd.Parameters.AddWithValue("@code_k", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(8).Value.ToString))
-                    cmd.Parameters.AddWithValue("@code_m", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(9).Value.ToString))
-                    cmd.Parameters.AddWithValue("@code_t", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(10).Value.ToString))
+                    cmd.Parameters.AddWithValue("@code_g", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(8).Value.ToString))
+                    cmd.Parameters.AddWithValue("@code_k", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(9).Value.ToString))
+                    cmd.Parameters.AddWithValue("@code_m", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(10).Value.ToString))
+                    cmd.Parameters.AddWithValue("@code_t", Trim(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(11).Value.ToString))
 
                     Dim da As New SqlDataAdapter(cmd)
                     da.Fill(dt)
