@@ -95,7 +95,7 @@ Partial Public Class Form_entakhab_hasab_asli
             End If
 
             If Form_Kh_Daryaft2.Visible = True And noe = 2 Then
-                Dim shart As String = ""
+                Dim shart As String = ShartCodeHesab
                 If NoeMali = 1 Then
                     shart = ShartCodeHesab & " code_g<>6 and "
 
@@ -234,7 +234,7 @@ Partial Public Class Form_entakhab_hasab_asli
             End Try
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
