@@ -59,7 +59,7 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste1
                 DataGridView3.CurrentCell = DataGridView3.Rows(0).Cells(0)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Form_entakhab_hasab_asli_vabaste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -193,7 +193,7 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste1
             DataGridView2.Columns(7).DataPropertyName = "code_m2"
             DataGridView2.Columns(8).DataPropertyName = "code_m3"
         Catch ex As Exception
-
+            If DataGridView1.CurrentRow IsNot Nothing Then Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         Try
