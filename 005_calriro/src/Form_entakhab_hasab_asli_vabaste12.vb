@@ -175,8 +175,8 @@ Public Class Form_entakhab_hasab_asli_vabaste12
                 Form_Daftare_Hesab.t1 = Val(DataGridView3.CurrentRow.Cells(15).Value.ToString)
                 Form_Daftare_Hesab.t12 = Val(DataGridView3.CurrentRow.Cells(16).Value.ToString)
                 ' Val turns an empty cell into 0, so a row missing a level looks up code 0 for it.
-                Form_Daftare_Hesab.TextBoxX1.Text = Trim(objDbfunctions.FunQry("select code_h from code_hasab  where     code_g  =" & Form_Daftare_Hesab.g1 & "  and  code_k  =" & Form_Daftare_Hesab.k1 & "  and  code_t  =" & Form_Daftare_Hesab.t1 & "  and  code_m  =" & Form_Daftare_Hesab.m1 & "  and  code_t2  =" & Form_Daftare_Hesab.t12 & "  and  salmali  =" & id_salmali & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.String))
-                Form_Daftare_Hesab.TextBoxX2.Text = Trim(objDbfunctions.FunQry("select name_m from code_hasab  where     code_g  =" & Form_Daftare_Hesab.g1 & "  and  code_k  =" & Form_Daftare_Hesab.k1 & "  and  code_t  =" & Form_Daftare_Hesab.t1 & "  and  code_m  =" & Form_Daftare_Hesab.m1 & "  and  code_t2  =" & Form_Daftare_Hesab.t12 & "  and  salmali  =" & id_salmali & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.String))
+                Form_Daftare_Hesab.TextBoxX1.Text = Trim(objDbfunctions.FunQry("select top 1 code_h from code_hasab  where     code_g  =" & Form_Daftare_Hesab.g1 & "  and  code_k  =" & Form_Daftare_Hesab.k1 & "  and  code_t  =" & Form_Daftare_Hesab.t1 & "  and  code_m  =" & Form_Daftare_Hesab.m1 & "  and  code_t2  =" & Form_Daftare_Hesab.t12 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by case when salmali=" & id_salmali & " then 0 else 1 end, salmali desc ", ClsFunction.DataType.String))
+                Form_Daftare_Hesab.TextBoxX2.Text = Trim(objDbfunctions.FunQry("select top 1 name_m from code_hasab  where     code_g  =" & Form_Daftare_Hesab.g1 & "  and  code_k  =" & Form_Daftare_Hesab.k1 & "  and  code_t  =" & Form_Daftare_Hesab.t1 & "  and  code_m  =" & Form_Daftare_Hesab.m1 & "  and  code_t2  =" & Form_Daftare_Hesab.t12 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by case when salmali=" & id_salmali & " then 0 else 1 end, salmali desc ", ClsFunction.DataType.String))
                 Try
 
                     Form_Daftare_Hesab.g = Val(DataGridView3.CurrentRow.Cells(17).Value.ToString)
@@ -245,7 +245,17 @@ Public Class Form_entakhab_hasab_asli_vabaste12
             ' stays open with nothing handed back.
             Me.Close()
         Catch ex As Exception
-
+            If DataGridView3.CurrentRow Is Nothing Then Exit Sub
+            If Form_Daftare_Hesab.Visible Then
+                Form_Daftare_Hesab.g1 = 0
+                Form_Daftare_Hesab.k1 = 0
+                Form_Daftare_Hesab.m1 = 0
+                Form_Daftare_Hesab.t1 = 0
+                Form_Daftare_Hesab.t12 = 0
+                Form_Daftare_Hesab.TextBoxX1.Text = ""
+                Form_Daftare_Hesab.TextBoxX2.Text = ""
+            End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub BindingNavigator1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigator1.KeyDown
