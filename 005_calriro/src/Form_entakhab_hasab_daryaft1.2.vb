@@ -81,6 +81,7 @@ Partial Public Class Form_entakhab_hasab_daryaft1
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -226,6 +227,7 @@ Partial Public Class Form_entakhab_hasab_daryaft1
             Try
                 sqlcom11.ExecuteNonQuery()
             Catch ex As System.Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         Else
             objDbfunctions.FunQry("delete from  daryaft_daramad  where code_g_daramad='" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString) & "' and code_k_daramad='" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "' and  code_m_daramad='" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "' and  code_t_daramad='" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "' and code_t2_daramad='" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "'  and id='" & id_chek & "'  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
