@@ -159,6 +159,9 @@ Public Class Form_entakhab_hasab_kol
             If Form_Daftare_Kol11.Visible Then
                 ' Val of an empty cell gives 0. If there is no current row, the exception is
                 ' swallowed and the form still closes.
+                If DataGridView1.CurrentRow.RowType <> Janus.Windows.GridEX.RowType.Record Then
+                    Exit Sub
+                End If
                 Form_Daftare_Kol11.g = Val(DataGridView1.CurrentRow.Cells(4).Value.ToString)
                 Form_Daftare_Kol11.k = Val(DataGridView1.CurrentRow.Cells(5).Value.ToString)
                 Form_Daftare_Kol11.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)
