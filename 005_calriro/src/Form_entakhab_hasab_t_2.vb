@@ -199,6 +199,8 @@ Public Class Form_entakhab_hasab_t_2
                 Form_Taraze_Tafzili.TextBoxX3.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Me.Close()
