@@ -71,6 +71,7 @@ Public Class Form_entakhab_moshtari
 
     End Sub
     Private Sub entekab()
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         ' If both forms are visible, both get filled and saved.
         If Form_sorataglam2.Visible = True Then
             ' The shown name is the trimmed Nam, a space, then the trimmed Name; this needs a
@@ -107,8 +108,12 @@ Public Class Form_entakhab_moshtari
 
     Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
         Form_tarif_hasab.ShowDialog()
-        ' Reloads so a newly defined account shows, if it passes db_show's filter.
-        db_show()
+        ' Reloads so a newly defined account shows, if it passes the current list's filter.
+        If ch1.Checked = True Then
+            db_goroh_show()
+        Else
+            db_show()
+        End If
 
     End Sub
 
@@ -131,7 +136,7 @@ Public Class Form_entakhab_moshtari
             Try
                 entekab()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -140,12 +145,16 @@ Public Class Form_entakhab_moshtari
         Try
             entekab()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Form_tarif_hasab_Vabaste.ShowDialog()
-        db_show()
+        If ch1.Checked = True Then
+            db_goroh_show()
+        Else
+            db_show()
+        End If
     End Sub
 End Class
