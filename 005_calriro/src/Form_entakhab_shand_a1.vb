@@ -280,9 +280,13 @@ Public Class Form_entakhab_shand_a1
         ' Copies only when the open voucher already has saved lines. A null max (none saved)
         ' converts to 0, so nothing is inserted and the window stays open.
         If dts.Rows.Count > 0 And max_sh > 0 Then
+            Dim con As SqlClient.SqlConnection = ClsFunction.setcon()
+            Dim tran As SqlClient.SqlTransaction = con.BeginTransaction()
+            Try
             For i = 0 To dts.Rows.Count - 1
                 command = New SqlClient.SqlCommand
-                command.Connection = ClsFunction.setcon()
+                command.Connection = con
+                command.Transaction = tran
                 command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,shomare,code_a,code_sh,code_b,code_da,code_dy,sh_fish,code_t2,code_goroh,code_zirgoroh)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@shomare,@code_a,@code_sh,@code_b,@code_da,@code_dy,@sh_fish,@code_t2,@code_goroh,@code_zirgoroh)"
                 command.Parameters.AddWithValue("@salmali", id_salmalia)
                 command.Parameters.AddWithValue("@code_s", Val(Form_sanad_ha1a.TextBox1.Text))
@@ -315,10 +319,19 @@ Public Class Form_entakhab_shand_a1
                 command.Parameters.AddWithValue("@code_t2", Val(dts.Rows(i).Item("code_t2").ToString))
                 command.Parameters.AddWithValue("@code_goroh", Val(dts.Rows(i).Item("code_goroh").ToString))
                 command.Parameters.AddWithValue("@code_zirgoroh", Val(dts.Rows(i).Item("code_zirgoroh").ToString))
-                ' Each line is inserted by its own command with no enclosing transaction, so an
-                ' exception part-way through leaves the lines already inserted.
+                ' Each line is inserted by its own command inside one transaction, so an
+                ' exception part-way through rolls back the lines already inserted.
                 command.ExecuteNonQuery()
             Next
+                tran.Commit()
+            Catch ex As Exception
+                Try
+                    tran.Rollback()
+                Catch ex2 As Exception
+                End Try
+                Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             ' Reloads the open voucher so the copied lines appear, then calls its sabt1.
             Form_sanad_ha1a.db_show()
             Form_sanad_ha1a.sabt1()
