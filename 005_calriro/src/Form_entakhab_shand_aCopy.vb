@@ -339,7 +339,7 @@ Public Class Form_entakhab_shand_aCopy
                         cmdHas_vab.Parameters.AddWithValue("@code_k", Val(tblhes_vab.Rows(0).Item(3).ToString))
                         cmdHas_vab.Parameters.AddWithValue("@code_m", Val(tblhes_vab.Rows(0).Item(4).ToString))
                         cmdHas_vab.Parameters.AddWithValue("@code_t", Val(tblhes_vab.Rows(0).Item(5).ToString))
-                        cmdHas_vab.Parameters.AddWithValue("@code_mh", Val((tblhes_vab.Rows(0).Item(7).ToString).Trim * (tblhes_vab.Rows(0).Item(8).ToString).Trim))
+                        cmdHas_vab.Parameters.AddWithValue("@code_mh", Val((tblhes_vab.Rows(0).Item(7).ToString).Trim & (tblhes_vab.Rows(0).Item(8).ToString).Trim))
                         cmdHas_vab.Parameters.AddWithValue("@sharh_articl", Form_sanad_ha1a.DataGridView1.Rows(j).Cells(4).Value.ToString.Trim)
                         cmdHas_vab.Parameters.AddWithValue("@mab_bad", Val(Form_sanad_ha1a.DataGridView1.Rows(j).Cells(5).Value.ToString))
                         cmdHas_vab.Parameters.AddWithValue("@mab_bas", Val(Form_sanad_ha1a.DataGridView1.Rows(j).Cells(6).Value.ToString))
