@@ -163,6 +163,9 @@ Public Class Form_filter_asnad1
         ' Strips the grouping commas, parses as Decimal and regroups, e.g. typing 1234567 shows
         ' 1,234,567. A value of 0 formats to an empty string. The reformatted text gives the same
         ' result on a second pass.
+        If Replace(TextBox5.Text, ",", "") <> "" And Not IsNumeric(Replace(TextBox5.Text, ",", "")) Then
+            TextBox5.Text = ""
+        End If
         If Replace(TextBox5.Text, ",", "") <> "" Then
             ' MaxLength 30 counts the commas, so at most 23 digits fit (23 digits plus 7 commas).
             ' That is within Decimal's range.
@@ -178,6 +181,9 @@ Public Class Form_filter_asnad1
 
     End Sub
     Private Sub TextBox4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
+        If Replace(TextBox4.Text, ",", "") <> "" And Not IsNumeric(Replace(TextBox4.Text, ",", "")) Then
+            TextBox4.Text = ""
+        End If
         If Replace(TextBox4.Text, ",", "") <> "" Then
             TextBox4.Text = Format(CDec(Replace(TextBox4.Text, ",", "")), "###,###,###,###,###,###,###,###,###,###,###,###")
             TextBox4.SelectionStart = Len(TextBox4.Text)
@@ -416,6 +422,9 @@ Public Class Form_filter_asnad1
     End Sub
 
     Private Sub TextBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged
+        If Replace(TextBox6.Text, ",", "") <> "" And Not IsNumeric(Replace(TextBox6.Text, ",", "")) Then
+            TextBox6.Text = ""
+        End If
         If Replace(TextBox6.Text, ",", "") <> "" Then
             TextBox6.Text = Format(CDec(Replace(TextBox6.Text, ",", "")), "###,###,###,###,###,###,###,###,###,###,###,###")
             TextBox6.SelectionStart = Len(TextBox6.Text)
@@ -425,6 +434,9 @@ Public Class Form_filter_asnad1
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
+        If Replace(TextBox2.Text, ",", "") <> "" And Not IsNumeric(Replace(TextBox2.Text, ",", "")) Then
+            TextBox2.Text = ""
+        End If
         If Replace(TextBox2.Text, ",", "") <> "" Then
             TextBox2.Text = Format(CDec(Replace(TextBox2.Text, ",", "")), "###,###,###,###,###,###,###,###,###,###,###,###")
             TextBox2.SelectionStart = Len(TextBox2.Text)
