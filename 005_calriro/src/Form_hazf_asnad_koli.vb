@@ -270,9 +270,8 @@ Public Class Form_hazf_asnad_koli
                 AddSanadParameters(dadapter.SelectCommand)
                 dadapter.SelectCommand.CommandType = CommandType.Text
                 dadapter.Fill(ds, "sabt")
-                ' Rows(0) assumes the voucher still exists in sanad1. If it is gone, this throws,
-                ' and nothing in the method catches it.
-                If Val(ds.Tables("sabt").Rows(0).Item(0).ToString) <> 1 Then
+                ' A voucher that is no longer in sanad1 is treated as deletable.
+                If ds.Tables("sabt").Rows.Count = 0 OrElse Val(ds.Tables("sabt").Rows(0).Item(0).ToString) <> 1 Then
                     result = 1
                 Else
                     result = 2
