@@ -27,8 +27,12 @@ Public Class Form_kartableKh
                 If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق برگشت ثبت داده شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
                 ' Deletes every approved-budget voucher row for this line's codes and fiscal year,
                 ' not just the selected grid row.
-                objDbfunctions.FunQry("delete from sanad2 where  noe_atf=N'ثبت بودجه مصوب' and   code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' and salmali=" & Val(id_salmali) & "", ClsFunction.DataType.DataTable)
-                dbshow()
+                Try
+                    objDbfunctions.FunQry("delete from sanad2 where  noe_atf=N'ثبت بودجه مصوب' and   code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' and salmali=" & Val(id_salmali) & "", ClsFunction.DataType.DataTable)
+                    dbshow()
+                Catch dbEx As Exception
+                    Pmsgbox.ShowMessage(1, dbEx.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                End Try
             End If
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
