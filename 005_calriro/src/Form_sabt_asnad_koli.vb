@@ -87,6 +87,7 @@ Public Class Form_sabt_asnad_koli
 
             Ds = Nothing
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Form_sabt_asnad_koli_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -329,7 +330,7 @@ Public Class Form_sabt_asnad_koli
                             Dim cmd As SqlClient.SqlCommand
                             cmd = New SqlClient.SqlCommand
                             cmd.Connection = ClsFunction.setcon
-                            cmd.CommandText = " update sanad1 set EditeSanad='1',sabt_m = 1 where sabt_m = 0 and code_s='" & Trim(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString) & "' and salmali='" & id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
+                            cmd.CommandText = " update sanad1 set EditeSanad='1',sabt_m = 1 where (sabt_m = 0 or sabt_m is null) and code_s='" & Trim(Me.DataGridView1.Rows(ii).Cells(0).Value.ToString) & "' and salmali='" & id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'"
                             cmd.CommandType = CommandType.Text
                             cmd.ExecuteNonQuery()
                         End If
