@@ -106,6 +106,7 @@ Public Class Form_sabt_sanad
                 ' own description from cell 1. Otherwise every row gets the fixed opening-voucher
                 ' text.
                 d = objDbfunctions.FunQry(" select CopyNameHesab from samat where CopyNameHesab='1' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                chek_rows()
                 ' Each opening row is inserted by its own command with no shared transaction. If
                 ' one insert fails, the rows already written stay in sanad2 and the header totals
                 ' are not updated.
@@ -133,7 +134,7 @@ Public Class Form_sabt_sanad
                     End If
 
                     ' The amount cells must hold numeric text. CDec raises on empty or non-numeric
-                    ' text, and that ends the loop partway through.
+                    ' text, which chek_rows detects before any row is written.
                     sqlcom.Parameters.AddWithValue("@mab_bad", CDec(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(2).Value.ToString))
                     sqlcom.Parameters.AddWithValue("@mab_bas", CDec(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(3).Value.ToString))
                     sqlcom.Parameters.AddWithValue("@code_h_m", Trim(Form_sanad_aftatahe.DataGridView1.Rows(rowIndex).Cells(0).Value.ToString))
@@ -189,6 +190,7 @@ Public Class Form_sabt_sanad
             If Form_sanad_ha1a.chek_date(Trim(Form_sanad_aftatahe.TextBoxX1.Text)) = False Then
                 Exit Sub
             End If
+            chek_rows()
             Dim code_s As Integer
             Dim d As DataTable
 
@@ -267,6 +269,18 @@ Public Class Form_sabt_sanad
 
 
         End If
+    End Sub
+    Private Sub chek_rows()
+        ' Runs the same cell conversions as the inserts, so a bad row raises before any write.
+        For R1 As Integer = 0 To Form_sanad_aftatahe.DataGridView1.Rows.Count - 1
+            Dim row As DataGridViewRow = Form_sanad_aftatahe.DataGridView1.Rows(R1)
+            For c As Integer = 0 To 12
+                If c <> 1 Then
+                    Dim s As String = row.Cells(c).Value.ToString
+                End If
+            Next
+            Dim m As Decimal = CDec(row.Cells(2).Value.ToString) + CDec(row.Cells(3).Value.ToString)
+        Next
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         entakhab()
