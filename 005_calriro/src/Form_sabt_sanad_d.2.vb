@@ -61,9 +61,8 @@ Partial Public Class Form_sabt_sanad_d
                         sharh_kol = sharh_kol & " - " & Trim(Form_Kh_Aval_Bank_Bargashti_Sandog1.DataGridView1.Rows(i).Cells(3).Value.ToString())
                     End If
 
-                    ' Each insert opens its own connection from setcon() and runs outside any
-                    ' shared transaction. If the credit insert fails, the debit line already
-                    ' written stays.
+                    ' Both inserts for a cheque share one connection from setcon() and one
+                    ' transaction. If the credit insert fails, the debit line is rolled back.
                     Dim command As SqlCommand = New SqlCommand()
                     command.Connection = setcon()
                     command.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
@@ -116,6 +115,9 @@ Partial Public Class Form_sabt_sanad_d
                     If Form_Kh_Aval_Bank_Bargashti_Sandog1.noe_form = "Form_Kh_Aval_Bargashti" Then
                         command.Parameters.AddWithValue("@noe_atf", "اول دوره نزذ برگشتی")
                     End If
+                    Dim tran As SqlTransaction = command.Connection.BeginTransaction()
+                    command.Transaction = tran
+                    Try
                     command.ExecuteNonQuery()
 
                     ' The credit line takes the next r, so each cheque fills two consecutive row
@@ -123,7 +125,8 @@ Partial Public Class Form_sabt_sanad_d
                     ' 10 and 11.
                     MaxR += 1
                     Dim command1 As SqlCommand = New SqlCommand()
-                    command1.Connection = setcon()
+                    command1.Connection = command.Connection
+                    command1.Transaction = tran
                     command1.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
 
                     command1.Parameters.AddWithValue("@salmali", id_salmali.ToString())
@@ -167,6 +170,11 @@ Partial Public Class Form_sabt_sanad_d
                         command1.Parameters.AddWithValue("@noe_atf", "اول دوره نزذ برگشتی")
                     End If
                     command1.ExecuteNonQuery()
+                    tran.Commit()
+                    Catch
+                        tran.Rollback()
+                        Throw
+                    End Try
                     MaxR += 1
 
                 End If
