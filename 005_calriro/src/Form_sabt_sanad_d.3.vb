@@ -38,10 +38,10 @@ Partial Public Class Form_sabt_sanad_d
             da.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where date_s=@date_s and  salmali='" & id_salmali.ToString & "'"
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(dt, "sanad1")
-            ' Rows(0) is read without a count check, so a sanad1 row must already exist for this
-            ' date and salmali. Under Option Compare Text the comparison of the trimmed values is
+            ' When no sanad1 row exists for this date and salmali, the mismatch message is shown.
+            ' Under Option Compare Text the comparison of the trimmed values is
             ' case-insensitive.
-            If Trim(dt.Tables("sanad1").Rows(0).Item(0)) <> (Trim(Form_Kh_Nagd.t2.Text)) Then
+            If dt.Tables("sanad1").Rows.Count = 0 OrElse Trim(dt.Tables("sanad1").Rows(0).Item(0)) <> (Trim(Form_Kh_Nagd.t2.Text)) Then
                 Pmsgbox.ShowMessage(1, "تاریخ  فرم با تاریخ سند برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
             End If
@@ -335,12 +335,12 @@ Partial Public Class Form_sabt_sanad_d
                         cmd6.Parameters.AddWithValue("@code_zirgoroh", Val(Form_Kh_Nagd.DataGridView1.Rows(gh).Cells(19).Value.ToString))
                         cmd6.Parameters.AddWithValue("@sh_atf", Val(Form_Kh_Nagd.t1.Text))
                         cmd6.Parameters.AddWithValue("@noe_atf", "نقد چک")
-                        ' Errors from this insert are ignored. j advances anyway, so the credit
-                        ' line below still gets the next r, whether or not this debit line was
-                        ' stored.
+                        ' Errors from this insert are passed on to the caller, so the credit line
+                        ' below is posted only after this debit line was stored.
                         Try
                             cmd6.ExecuteNonQuery()
                         Catch ex As Exception
+                            Throw
                         End Try
 
                         j = j + 1
