@@ -113,19 +113,34 @@ Partial Public Class Form_sabt_sanad_d
 
         Dim cn As New SqlClient.SqlConnection
         ' cn ends up pointing at the shared set_data.con object, so the New connection above is
-        ' discarded. ChangeDatabase then switches that shared connection to mivirel for
-        ' every later user of it, and it needs the connection to be open already.
+        ' discarded. ChangeDatabase switches that shared connection to mivirel for the read
+        ' below and back afterwards, and it needs the connection to be open already.
         cn = Fensaro.set_data.con
         cn.ChangeDatabase("mivirel")
 
         Dim dt_sodoor_ghabz As New DataTable
         ' set_data.Qury must return the columns code_h1, g1, k1, m1, t11, code_v1, tadad, mab_v,
-        ' t21, v11, v21, code_a and code_g. Any missing name throws inside the loop.
+        ' t21, v11, v21 (debit side), their credit-side twins ending in 2, code_a and code_g. Any
+        ' missing name throws inside the loop.
         Dim da_sodoor_ghabz As New SqlDataAdapter(set_data.Qury, cn)
         da_sodoor_ghabz.Fill(dt_sodoor_ghabz)
+        cn.ChangeDatabase(Fensaro.set_data.databaseName)
         ' An empty receipt closes the form and returns. On the new-voucher path the header row
-        ' inserted above stays in sanad1 with no lines.
+        ' inserted above is removed from sanad1 first.
         If dt_sodoor_ghabz.Rows.Count < 1 Then
+            If sabt_new = True Then
+                Dim cmddel As New SqlClient.SqlCommand
+                cmddel.Connection = ClsFunction.setcon
+                cmddel.CommandText = "delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+                cmddel.Parameters.AddWithValue("@code_s", code_s)
+                cmddel.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString())
+                cmddel.Parameters.AddWithValue("@code_a", set_data.code_a)
+                cmddel.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+                cmddel.Parameters.AddWithValue("@code_b", set_data.code_b)
+                cmddel.Parameters.AddWithValue("@code_da", set_data.code_da)
+                cmddel.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+                cmddel.ExecuteNonQuery()
+            End If
             Call Close()
             Exit Function
 
@@ -179,25 +194,25 @@ Partial Public Class Form_sabt_sanad_d
             cmd_m.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString())
             cmd_m.Parameters.AddWithValue("@code_s", code_s)
             cmd_m.Parameters.AddWithValue("@r", r)
-            cmd_m.Parameters.AddWithValue("@code_h", dt_sodoor_ghabz.Rows(i)("code_h1").ToString.Trim())
-            cmd_m.Parameters.AddWithValue("@code_g", Val(dt_sodoor_ghabz.Rows(i)("g1").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_k", Val(dt_sodoor_ghabz.Rows(i)("k1").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_m", Val(dt_sodoor_ghabz.Rows(i)("m1").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_t", Val(dt_sodoor_ghabz.Rows(i)("t11").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_mh", Trim(dt_sodoor_ghabz.Rows(i)("code_v1").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_h", dt_sodoor_ghabz.Rows(i)("code_h2").ToString.Trim())
+            cmd_m.Parameters.AddWithValue("@code_g", Val(dt_sodoor_ghabz.Rows(i)("g2").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_k", Val(dt_sodoor_ghabz.Rows(i)("k2").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_m", Val(dt_sodoor_ghabz.Rows(i)("m2").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_t", Val(dt_sodoor_ghabz.Rows(i)("t12").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_mh", Trim(dt_sodoor_ghabz.Rows(i)("code_v2").ToString.Trim()))
             cmd_m.Parameters.AddWithValue("@sharh_articl", set_data.Shart)
-            cmd_m.Parameters.AddWithValue("@mab_bad", Math.Round(Val(dt_sodoor_ghabz.Rows(i)("tadad").ToString.Trim()) * Val(dt_sodoor_ghabz.Rows(i)("mab_v").ToString.Trim())))
-            cmd_m.Parameters.AddWithValue("@mab_bas", 0)
-            cmd_m.Parameters.AddWithValue("@code_h_m", dt_sodoor_ghabz.Rows(i)("code_h1").ToString.Trim() + dt_sodoor_ghabz.Rows(i)("code_v1").ToString.Trim())
+            cmd_m.Parameters.AddWithValue("@mab_bad", 0)
+            cmd_m.Parameters.AddWithValue("@mab_bas", Math.Round(Val(dt_sodoor_ghabz.Rows(i)("tadad").ToString.Trim()) * Val(dt_sodoor_ghabz.Rows(i)("mab_v").ToString.Trim())))
+            cmd_m.Parameters.AddWithValue("@code_h_m", dt_sodoor_ghabz.Rows(i)("code_h2").ToString.Trim() + dt_sodoor_ghabz.Rows(i)("code_v2").ToString.Trim())
             cmd_m.Parameters.AddWithValue("@sh_fish", "0")
             cmd_m.Parameters.AddWithValue("@code_a", set_data.code_a)
             cmd_m.Parameters.AddWithValue("@code_sh", set_data.code_sh)
             cmd_m.Parameters.AddWithValue("@code_b", set_data.code_b)
             cmd_m.Parameters.AddWithValue("@code_da", set_data.code_da)
             cmd_m.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-            cmd_m.Parameters.AddWithValue("@code_t2", Val(dt_sodoor_ghabz.Rows(i)("t21").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_goroh", Val(dt_sodoor_ghabz.Rows(i)("v11").ToString.Trim()))
-            cmd_m.Parameters.AddWithValue("@code_zirgoroh", Val(dt_sodoor_ghabz.Rows(i)("v21").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_t2", Val(dt_sodoor_ghabz.Rows(i)("t22").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_goroh", Val(dt_sodoor_ghabz.Rows(i)("v12").ToString.Trim()))
+            cmd_m.Parameters.AddWithValue("@code_zirgoroh", Val(dt_sodoor_ghabz.Rows(i)("v22").ToString.Trim()))
             cmd_m.Parameters.AddWithValue("@sh_atf", Val(dt_sodoor_ghabz.Rows(i)("code_a").ToString.Trim() + dt_sodoor_ghabz.Rows(i)("code_g").ToString.Trim()))
             cmd_m.Parameters.AddWithValue("@noe_atf", "قبض اموال")
             cmd_m.ExecuteNonQuery()
