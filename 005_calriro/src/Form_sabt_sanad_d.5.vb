@@ -40,17 +40,15 @@ Partial Public Class Form_sabt_sanad_d
             ad.SelectCommand.Parameters.AddWithValue("@date_s", Trim(Form_Kh_Vosol1.t2.Text))
             ad.SelectCommand.CommandType = CommandType.Text
             ad.Fill(ds, "sanad2")
-            ' This query reuses the @date_s parameter added at 34, since the command keeps its
-            ' Parameters between fills. Clearing them or building a new command here would leave
-            ' the query without a value.
-            ad.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where date_s=@date_s and  salmali='" & set_data.id_salmali.ToString() & "'"
+            ' The command keeps its Parameters between fills; this query adds @code_s to @date_s.
+            ad.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where code_s=@code_s and  salmali='" & set_data.id_salmali.ToString() & "'"
+            ad.SelectCommand.Parameters.AddWithValue("@code_s", DataGridView2.CurrentRow.Cells(0).Value)
             ad.SelectCommand.CommandType = CommandType.Text
             ad.Fill(ds, "sanad1")
-            ' Only the first row is read, and the query has no ORDER BY. With several vouchers on
-            ' the date, the server decides which one receives the lines. At least one voucher must
-            ' exist on that date, since Rows(0) on an empty result throws before the message can
-            ' show.
-            If Trim(ds.Tables("sanad1").Rows(0).Item(0)) <> Trim(Form_Kh_Vosol1.t2.Text) Then
+            ' The voucher used is the one selected in DataGridView2, so with several vouchers on
+            ' the date the chosen one receives the lines. When it is missing or its date differs
+            ' from the form's, the message shows.
+            If ds.Tables("sanad1").Rows.Count = 0 OrElse Trim(ds.Tables("sanad1").Rows(0).Item(0)) <> Trim(Form_Kh_Vosol1.t2.Text) Then
                 Pmsgbox.ShowMessage(1, "تاریخ  فرم با تاریخ سند برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
 
