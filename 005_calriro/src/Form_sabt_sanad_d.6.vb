@@ -32,9 +32,10 @@ Partial Public Class Form_sabt_sanad_d
             rd.SelectCommand.Parameters.AddWithValue("@date_s", Trim(Form_Kh_Odat.t2.Text))
             rd.SelectCommand.CommandType = CommandType.Text
             rd.Fill(dss, "sanad2")
-            ' The voucher used is the first sanad1 row that has the form's date. If no voucher has
-            ' that date, Rows(0) fails and the caller's Catch ends the attempt.
-            rd.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where date_s=@date_s and  salmali='" & id_salmali.ToString & "'"
+            ' The voucher used is the one selected in DataGridView2. If it is not found, Rows(0)
+            ' fails and the caller's Catch ends the attempt.
+            rd.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where code_s=@code_s and  salmali='" & id_salmali.ToString & "'"
+            rd.SelectCommand.Parameters.AddWithValue("@code_s", DataGridView2.CurrentRow.Cells(0).Value)
             rd.SelectCommand.CommandType = CommandType.Text
             rd.Fill(dss, "sanad1")
             If Trim(dss.Tables("sanad1").Rows(0).Item(0)) <> Trim(Form_Kh_Odat.t2.Text) Then
@@ -259,7 +260,7 @@ Partial Public Class Form_sabt_sanad_d
                 Exit Sub
             End If
 
-            ' Any exception ends the attempt without a message and leaves the dialog open. Lines
+            ' Any exception ends the attempt with its message shown and leaves the dialog open. Lines
             ' already inserted stay in the database.
             Try
                 If Trim(ds.Tables("sanad").Rows(0).Item(0).ToString) <> "1" Then   'is open sand
@@ -312,7 +313,7 @@ Partial Public Class Form_sabt_sanad_d
                     Exit Sub
                 End If
             Catch ex As Exception
-
+                ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
             ds = Nothing
             Exit Sub
