@@ -20,7 +20,7 @@ Partial Public Class Form_sabt_sanada
     ''' Posts the approved budget total as one debit line and one credit line in a voucher. It
     ''' creates a new voucher when sabt_new is True and otherwise appends to the voucher selected in
     ''' DataGridView2. It returns False on every validation exit and True once both inserts have
-    ''' been attempted.
+    ''' been saved.
     ''' </summary>
     Private Function sabt_Form_Budget_Khartablebodjekholase() As Boolean
         Dim dt As DataTable
@@ -183,6 +183,7 @@ Partial Public Class Form_sabt_sanada
             ' number.
             b = b + 1
         Catch ex As Exception
+            Exit Function
         End Try
         '' هزینه عمومی
 
@@ -221,11 +222,19 @@ Partial Public Class Form_sabt_sanada
             cmd_ADD.ExecuteNonQuery()
             b = b + 1
         Catch ex As Exception
+            Dim cmd_DEL As New SqlClient.SqlCommand
+            cmd_DEL.Connection = ClsFunction.setcon
+            cmd_DEL.CommandText = "delete from sanad2 where code_s=@code_s and r=@r and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
+            SetSanadFilter(cmd_DEL)
+            cmd_DEL.Parameters.AddWithValue("@code_s", a)
+            cmd_DEL.Parameters.AddWithValue("@r", b - 1)
+            cmd_DEL.ExecuteNonQuery()
+            Exit Function
         End Try
 
         ds = Nothing
-        ' Reaching this line does not mean both lines were saved, because failures in either
-        ' insert block are discarded.
+        ' Reaching this line means both lines were saved, because a failure in either insert
+        ' block exits with False.
         sabt_Form_Budget_Khartablebodjekholase = True
     End Function
 End Class
