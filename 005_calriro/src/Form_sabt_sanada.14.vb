@@ -431,10 +431,16 @@ Partial Public Class Form_sabt_sanada
                                 code_m = Val(tbhasdrmd.Rows(X1).Item(2).ToString)
                                 code_t = Val(tbhasdrmd.Rows(X1).Item(3).ToString)
                                 code_t2 = Val(tbhasdrmd.Rows(X1).Item(4).ToString)
-                                ' The code_h lookup is keyed only by the five account parts, not
-                                ' by salmali or the scope columns. Row 0 of the result supplies
-                                ' code_h.
-                                tbhas = objDbfunctions.FunQry("select code_h from  code_hasab where code_g=" & code_g & " and code_k=" & code_k & " and code_m=" & code_m & " and code_t=" & code_t & " and  code_t2=" & code_t2 & "  ", ClsFunction.DataType.DataTable)
+                                ' The code_h lookup is keyed by the five account parts, salmali
+                                ' and the scope columns. Row 0 of the result supplies code_h.
+                                ' Without a row, code_h is built by Form_tarif_hasab.code_hasab.
+                                tbhas = QueryTable("select code_h from  code_hasab where code_g=@g and code_k=@k and code_m=@m and code_t=@t and  code_t2=@t2 and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", "@g", code_g, "@k", code_k, "@m", code_m, "@t", code_t, "@t2", code_t2)
+                                Dim code_hd As String
+                                If tbhas.Rows.Count > 0 Then
+                                    code_hd = Trim(tbhas.Rows(0).Item(0).ToString)
+                                Else
+                                    code_hd = Trim(Form_tarif_hasab.code_hasab(code_g, code_k, code_m, code_t, code_t2))
+                                End If
 
                                 Dim cmddr As New SqlCommand
                                 cmddr.Connection = ClsFunction.setcon
@@ -442,7 +448,7 @@ Partial Public Class Form_sabt_sanada
                                 cmddr.Parameters.AddWithValue("@salmali", id_salmali)
                                 cmddr.Parameters.AddWithValue("@code_s", snd)
                                 cmddr.Parameters.AddWithValue("@r", snd_de)
-                                cmddr.Parameters.AddWithValue("@code_h", Trim(tbhas.Rows(0).Item(0).ToString))
+                                cmddr.Parameters.AddWithValue("@code_h", code_hd)
                                 cmddr.Parameters.AddWithValue("@code_g", Val(tbhasdrmd.Rows(X1).Item(0).ToString))
                                 cmddr.Parameters.AddWithValue("@code_k", Val(tbhasdrmd.Rows(X1).Item(1).ToString))
                                 cmddr.Parameters.AddWithValue("@code_m", Val(tbhasdrmd.Rows(X1).Item(2).ToString))
@@ -460,9 +466,9 @@ Partial Public Class Form_sabt_sanada
                                 cmddr.Parameters.AddWithValue("@mab_bad", 0)
                                 cmddr.Parameters.AddWithValue("@mab_bas", Val(tbhasdrmd.Rows(X1).Item(5).ToString))
                                 If Val(tbhasdrmd.Rows(X1).Item("code_gv_daramad").ToString) = 0 Then
-                                    cmddr.Parameters.AddWithValue("@code_h_m", Trim(tbhas.Rows(0).Item(0).ToString))
+                                    cmddr.Parameters.AddWithValue("@code_h_m", code_hd)
                                 Else
-                                    cmddr.Parameters.AddWithValue("@code_h_m", Trim(tbhas.Rows(0).Item(0).ToString) & Trim(tbhasdrmd.Rows(X1).Item("code_gv_daramad").ToString) & Trim(tbhasdrmd.Rows(X1).Item("code_zv_daramad").ToString))
+                                    cmddr.Parameters.AddWithValue("@code_h_m", code_hd & Trim(tbhasdrmd.Rows(X1).Item("code_gv_daramad").ToString) & Trim(tbhasdrmd.Rows(X1).Item("code_zv_daramad").ToString))
                                 End If
                                 cmddr.Parameters.AddWithValue("@sh_fish", Trim(Form_Kh_Nagd.DataGridView1.Rows(i).Cells(2).Value.ToString))
                                 cmddr.Parameters.AddWithValue("@code_a", code_a)
@@ -647,7 +653,7 @@ Partial Public Class Form_sabt_sanada
                             Try
                                 cmd1.ExecuteNonQuery()
                             Catch ex As Exception
-
+                                Throw
                             End Try
 
                             snd_de = snd_de + 1
@@ -702,15 +708,16 @@ Partial Public Class Form_sabt_sanada
                             tbIDHASAB = QueryTable("SELECT     code_g_t_a, code_k_t_a, code_m_t_a, code_t_t_a, code_t2_t_a,code_gv_t_a,code_zv_t_a, code_g_h_a, code_k_h_a, code_m_h_a, code_t_h_a, code_t2_h_a,code_gv_h_a,code_zv_h_a  FROM daryaft2 where id=@id  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and noe<2  ", "@id", CStr(Val(Form_Kh_Nagd.DataGridView1.Rows(i).Cells(27).Value.ToString())))
                             ' When daryaft2 has no scoped row with noe below 2, the accounts come
                             ' from pish_farz entries r '3' and '4', ordered by r. Rows(0) (r 3)
-                            ' fills the credit side and Rows(1) (r 4) fills the debit side, so
-                            ' both entries must exist. code_t and code_t2 are forced to '0', while
+                            ' fills the credit side and Rows(1) (r 4) fills the debit side;
+                            ' without both entries nothing is posted for this pair. code_t and code_t2 are forced to '0', while
                             ' gv/zv are still read from daryaft2 by id alone. If no daryaft2 row
                             ' has this id at all, nothing is posted for this pair.
                             If tbIDHASAB.Rows.Count < 1 Then
                                 Dim tbhasbare As New DataTable
                                 tbhasbare = QueryTable("select code_g,code_k,code_m,code_t,code_t2 from  pish_farz   where  (r='3' or r='4') and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by r   ")
-
-                                tbIDHASAB = QueryTable("SELECT     @g_t as code_g_t_a,@k_t as  code_k_t_a,@m_t as  code_m_t_a, '0' as code_t_t_a,'0' as  code_t2_t_a,code_gv_t_a,code_zv_t_a,@g_h as  code_g_h_a, @k_h as code_k_h_a,@m_h as code_m_h_a, '0' as code_t_h_a,'0' as  code_t2_h_a,code_gv_h_a,code_zv_h_a  FROM daryaft2 where id=@id  ", "@g_t", tbhasbare.Rows(1).Item(0).ToString.Trim, "@k_t", tbhasbare.Rows(1).Item(1).ToString.Trim, "@m_t", tbhasbare.Rows(1).Item(2).ToString.Trim, "@g_h", tbhasbare.Rows(0).Item(0).ToString.Trim, "@k_h", tbhasbare.Rows(0).Item(1).ToString.Trim, "@m_h", tbhasbare.Rows(0).Item(2).ToString.Trim, "@id", CStr(Val(Form_Kh_Nagd.DataGridView1.Rows(i).Cells(27).Value.ToString())))
+                                If tbhasbare.Rows.Count > 1 Then
+                                    tbIDHASAB = QueryTable("SELECT     @g_t as code_g_t_a,@k_t as  code_k_t_a,@m_t as  code_m_t_a, '0' as code_t_t_a,'0' as  code_t2_t_a,code_gv_t_a,code_zv_t_a,@g_h as  code_g_h_a, @k_h as code_k_h_a,@m_h as code_m_h_a, '0' as code_t_h_a,'0' as  code_t2_h_a,code_gv_h_a,code_zv_h_a  FROM daryaft2 where id=@id  ", "@g_t", tbhasbare.Rows(1).Item(0).ToString.Trim, "@k_t", tbhasbare.Rows(1).Item(1).ToString.Trim, "@m_t", tbhasbare.Rows(1).Item(2).ToString.Trim, "@g_h", tbhasbare.Rows(0).Item(0).ToString.Trim, "@k_h", tbhasbare.Rows(0).Item(1).ToString.Trim, "@m_h", tbhasbare.Rows(0).Item(2).ToString.Trim, "@id", CStr(Val(Form_Kh_Nagd.DataGridView1.Rows(i).Cells(27).Value.ToString())))
+                                End If
                             End If
                             If tbIDHASAB.Rows.Count > 0 Then
                                 ' Only the debit side is skipped for NoeMali 4. The credit line at
