@@ -25,7 +25,7 @@ Partial Public Class Form_sabt_sanada
                     ' under salmali 0.
                     cmd.Parameters.AddWithValue("@salmali", Val(dt2.Rows(i)(0).ToString))
                     cmd.Parameters.AddWithValue("@code_groh", code_groh)
-                    cmd.Parameters.AddWithValue("@code_zirgroh", code_zirgroh)
+                    cmd.Parameters.AddWithValue("@code_zirgroh", dt.Rows(j)(0))
                     cmd.Parameters.AddWithValue("@code_g", code_g)
                     cmd.Parameters.AddWithValue("@code_k", code_k)
                     cmd.Parameters.AddWithValue("@code_m", code_m)
@@ -38,10 +38,9 @@ Partial Public Class Form_sabt_sanada
                     cmd.Parameters.AddWithValue("@code_b", set_data.code_b)
                     cmd.Parameters.AddWithValue("@code_da", set_data.code_da)
                     cmd.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-                    ' Both codes are Integers, so + adds rather than joins before Trim turns the
-                    ' sum into text: code_groh 3 and code_zirgroh 12 store code_v "15", as do 10
-                    ' and 5.
-                    cmd.Parameters.AddWithValue("@code_v", Trim(code_groh + code_zirgroh))
+                    ' The group code and the row's sub-group code are joined as text, so
+                    ' code_groh 3 and sub-group 12 store code_v "312".
+                    cmd.Parameters.AddWithValue("@code_v", Trim(code_groh & dt.Rows(j)(0).ToString))
 
                     ' An insert that throws is passed over, so the remaining sub-groups and years
                     ' are still tried and the flag updates below still run.
