@@ -211,6 +211,7 @@ Partial Public Class Form_sabt_sanada
                         Try
                             cmd3.ExecuteNonQuery()
                         Catch ex As Exception
+                            Throw
                         End Try
 
                         If da.Rows.Count > 0 Then
