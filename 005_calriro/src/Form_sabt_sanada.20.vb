@@ -27,7 +27,7 @@ Partial Public Class Form_sabt_sanada
             adp_max_s.Fill(ds_max_s, "sanad2")
 
             '-------------------------------------
-            adp_max_s.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where  code_s=@code_s and  date_s=@date_s and  salmali=@salmali"
+            adp_max_s.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where  code_s=@code_s and  salmali=@salmali"
             adp_max_s.SelectCommand.CommandType = CommandType.Text
 
             adp_max_s.Fill(ds_max_s, "sanad1")
@@ -141,6 +141,17 @@ Partial Public Class Form_sabt_sanada
         con.ChangeDatabase(Fensaro.set_data.databaseName)
 
         If dt_moadel.Rows.Count < 1 Or dt_kasr.Rows.Count < 1 Or dt_h3.Rows.Count < 1 Or dt_h4.Rows.Count < 1 Then
+            If sabt_new = True Then
+                Dim cmd_del As New SqlCommand("delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon)
+                cmd_del.Parameters.AddWithValue("@code_s", cod_s)
+                cmd_del.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
+                cmd_del.Parameters.AddWithValue("@code_a", set_data.code_a)
+                cmd_del.Parameters.AddWithValue("@code_sh", set_data.code_sh)
+                cmd_del.Parameters.AddWithValue("@code_b", set_data.code_b)
+                cmd_del.Parameters.AddWithValue("@code_da", set_data.code_da)
+                cmd_del.Parameters.AddWithValue("@code_dy", set_data.code_dy)
+                cmd_del.ExecuteNonQuery()
+            End If
             Me.Close()
             Exit Function
         End If
