@@ -50,7 +50,7 @@ Partial Public Class Form_sabt_sanada
 
             ' Stops before anything is written when the selected voucher's date differs from the
             ' form date.
-            If Trim(dat.Tables("sanad1").Rows(0).Item(0)) <> Trim(date_s) Then
+            If dat.Tables("sanad1").Rows.Count = 0 OrElse Trim(dat.Tables("sanad1").Rows(0).Item(0)) <> Trim(date_s) Then
                 Pmsgbox.ShowMessage(1, "تاریخ  فرم با تاریخ سند برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
             End If
@@ -166,7 +166,22 @@ Partial Public Class Form_sabt_sanada
         a111.ChangeDatabase(Fensaro.set_data.databaseName)
 
         ' No voucher line is written unless both the debit and the credit query returned rows.
-        If dr1.Rows.Count < 1 Or dr2.Rows.Count < 1 Then Me.Close() : Exit Function
+        If dr1.Rows.Count < 1 Or dr2.Rows.Count < 1 Then
+            If sabt_new = True Then
+                Dim xcDel As SqlCommand = New SqlCommand
+                xcDel.Connection = ClsFunction.setcon()
+                xcDel.CommandText = "delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+                xcDel.Parameters.AddWithValue("@code_s", codesanad)
+                xcDel.Parameters.AddWithValue("@salmali", id_salmali.ToString)
+                xcDel.Parameters.AddWithValue("@code_a", Convert.ToString(code_a))
+                xcDel.Parameters.AddWithValue("@code_sh", Convert.ToString(code_sh))
+                xcDel.Parameters.AddWithValue("@code_b", Convert.ToString(code_b))
+                xcDel.Parameters.AddWithValue("@code_da", Convert.ToString(code_da))
+                xcDel.Parameters.AddWithValue("@code_dy", Convert.ToString(code_dy))
+                xcDel.ExecuteNonQuery()
+            End If
+            Me.Close() : Exit Function
+        End If
 
         ' rsanad keeps counting across both loops, so credit lines follow the debit lines. With r
         ' starting at 1 and three debit rows, debits get 1 to 3 and credits start at 4.
@@ -254,6 +269,7 @@ Partial Public Class Form_sabt_sanada
         ' code_s gives callers the number of the voucher that received the lines.
         code_s = codesanad
         dat = Nothing
+        Return True
 
     End Function
 
