@@ -7,7 +7,7 @@ Partial Public Class Form_sabt_sanada
     ''' Saves the selected rows of the statement in Form_sorataglam2 as voucher lines. It either
     ''' creates a new voucher (sabt_new) or appends to the voucher chosen in DataGridView2. Returns
     ''' True only when every step reaches the end; the date rejections and any exception reaching
-    ''' the outer handler return False. Each statement runs on its own with no shared transaction,
+    ''' the outer handler (which shows its message) return False. Each statement runs on its own with no shared transaction,
     ''' so rows written before a failure stay in the database.
     ''' </summary>
     Public Function sabt_Form_Sorataglam() As Boolean
@@ -95,14 +95,15 @@ Partial Public Class Form_sabt_sanada
                 command.Parameters.AddWithValue("@code_da", set_data.code_da)
                 command.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                 Try
-                    ' A failed header insert is swallowed, and the lines below are still written
-                    ' under IdSanad.
+                    ' A failed header insert ends the save before any line is written under
+                    ' IdSanad.
                     command.ExecuteNonQuery()
 
                     ' Atf is set to the new voucher number.
                     objDbfunctions.FunQry("update sanad1 set Atf='" & IdSanad & "'  where code_s='" & IdSanad & "' and salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 ' A new voucher's lines start at 1.
@@ -142,8 +143,7 @@ Partial Public Class Form_sabt_sanada
                 Name_h_v = ""
                 Try
 
-                    ' A failed lookup leaves code_h and Name_hm empty, and the line is still
-                    ' inserted.
+                    ' A failed lookup ends the save, and the line is not inserted.
                     code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(h.Rows(i)("code_g").ToString) & "' and code_k='" & Val(h.Rows(i)("code_k").ToString) & "' and code_m='" & Val(h.Rows(i)("code_m").ToString) & "' and code_t='" & Val(h.Rows(i)("code_t").ToString) & "' and code_t2='" & Val(h.Rows(i)("code_t2").ToString) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.[string]).ToString.Trim
                     Name_hm = objDbfunctions.FunQry("select name_m  from code_hasab  where  code_g='" & Val(h.Rows(i)("code_g").ToString) & "' and code_k='" & Val(h.Rows(i)("code_k").ToString) & "' and code_m='" & Val(h.Rows(i)("code_m").ToString) & "' and code_t='" & Val(h.Rows(i)("code_t").ToString) & "' and code_t2='" & Val(h.Rows(i)("code_t2").ToString) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.[string]).ToString.Trim
 
@@ -155,6 +155,7 @@ Partial Public Class Form_sabt_sanada
                         Name_hm = objDbfunctions.FunQry("select name_m  from zirgroh_vabaste  where  code_groh='" & Val(h.Rows(i)("code_goroh").ToString) & "' and code_m='" & Val(h.Rows(i)("code_zirgoroh").ToString) & "' and code_m1='" & Val(h.Rows(i)("code_m1").ToString) & "' and code_m2='" & Val(h.Rows(i)("code_m2").ToString) & "' and code_m3='" & Val(h.Rows(i)("code_m3").ToString) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.[string]).ToString.Trim
                     End If
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 command = New SqlClient.SqlCommand()
@@ -204,6 +205,7 @@ Partial Public Class Form_sabt_sanada
                 Try
                     command.ExecuteNonQuery()
                 Catch ex As Exception
+                    Throw
                 End Try
 
                 'درج انتقال مراکز هزینه به اسناد
@@ -230,8 +232,7 @@ Partial Public Class Form_sabt_sanada
 
                     End If
                 End If
-                ' Advances even when the line insert above failed silently. A failed line
-                ' therefore leaves a gap in r rather than shifting the later lines.
+                ' Advances once for each debit line written above.
                 RSanad += 1
 
             Next
@@ -474,6 +475,7 @@ Partial Public Class Form_sabt_sanada
 
             Return True
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Function
