@@ -88,6 +88,7 @@ Partial Public Class Form_sabt_sanada
                     command404.ExecuteNonQuery()
                     objDbfunctions.FunQry("update sanad1 set Atf='" & CType(CodeSNew, String) & "'  where code_s='" & CType(CodeSNew, String) & "' and salmali='" & CType(id_salmali, String) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
                 Catch ex As Exception
+                    Throw
                 End Try
                 CodeS_ = CodeSNew
                 R_ = 1
@@ -145,12 +146,12 @@ Partial Public Class Form_sabt_sanada
                     Code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(data_p2.Rows(j1).Item("code_gp").ToString()) & "' and code_k='" & Val(data_p2.Rows(j1).Item("code_kp").ToString()) & "' and code_m='" & Val(data_p2.Rows(j1).Item("code_mp").ToString()) & "' and code_t='" & Val(data_p2.Rows(j1).Item("code_tp").ToString()) & "' and code_t2='" & Val(data_p2.Rows(j1).Item("code_t2p").ToString()) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.String).ToString.Trim
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 Dim command5 As SqlCommand
                 command5 = New SqlCommand
                 command5.Connection = ClsFunction.setcon()
-                command5.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
+                command5.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf,code_m1,code_m2,code_m3)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf,@code_m1,@code_m2,@code_m3)"
 
                 command5.Parameters.AddWithValue("@salmali", CType(id_salmali.ToString, Object))
                 command5.Parameters.AddWithValue("@code_s", CType(CodeS_, Object))
@@ -294,6 +295,7 @@ Partial Public Class Form_sabt_sanada
                 Try
                     command5.ExecuteNonQuery()
                 Catch ex As Exception
+                    Throw
                 End Try
                 If (Val(data_p2.Rows(j2).Item("code_g").ToString()) = 8 And NoeMali = 1 Or Val(data_p2.Rows(j2).Item("code_g").ToString()) = 7 And NoeMali = 3) And Val(data_p2.Rows(j2).Item("code_goroh").ToString()) > 0 Then
                     If Val(data_p2.Rows(j2).Item("r").ToString()) = 0 Then
@@ -476,8 +478,8 @@ Partial Public Class Form_sabt_sanada
             dataset2 = Nothing
             Return True
         Catch ex As Exception
-
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Return False
         End Try
 
     End Function
