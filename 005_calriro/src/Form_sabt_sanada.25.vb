@@ -72,7 +72,7 @@ Partial Public Class Form_sabt_sanada
             Try
                 sql1.ExecuteNonQuery()
             Catch ex2 As Exception
-
+                Exit Function
             End Try
             objDbfunctions.FunQry("update sanad1 set Atf='" & Ser & "'  where code_s='" & Ser & "' and salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
             Ser = Val(Ser)
@@ -92,6 +92,7 @@ Partial Public Class Form_sabt_sanada
             str1 = ""
             For i = 0 To Form_Kh_Mororetebarat.GridEX1.RowCount - 1
                 Try
+                    tf = False
                     tf = CBool(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(11).Value)
                     If tf = True Then
 
@@ -391,7 +392,7 @@ Partial Public Class Form_sabt_sanada
                                 sql2.Parameters.AddWithValue("@sh_atf", 0)
                                 sql2.Parameters.AddWithValue("@noe_atf", "مروراعتبارات")
                                 sql2.Parameters.AddWithValue("@CodeSEtebar", 0)
-                                If Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(13).Value.ToString) > 1 Then
+                                If Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(13).Value.ToString) > 1 And Not (Val(dt_g.Rows(i1).Item("g_m")) = 6 And Val(dt_g.Rows(i1).Item("k_m")) = 7 And Val(dt_g.Rows(i1).Item("m_m")) = 1) And Not (Val(dt_g.Rows(i1).Item("g_m")) = 6 And Val(dt_g.Rows(i1).Item("k_m")) = 8 And Val(dt_g.Rows(i1).Item("m_m")) = 1) Then
                                     sql2.Parameters.AddWithValue("@code_m1", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(26).Value.ToString))
                                     sql2.Parameters.AddWithValue("@code_m2", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(27).Value.ToString))
                                     sql2.Parameters.AddWithValue("@code_m3", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(28).Value.ToString))
@@ -449,7 +450,7 @@ Partial Public Class Form_sabt_sanada
                                 sql2.Parameters.AddWithValue("@sh_atf", 0)
                                 sql2.Parameters.AddWithValue("@noe_atf", "مروراعتبارات")
                                 sql2.Parameters.AddWithValue("@CodeSEtebar", 0)
-                                If Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(13).Value.ToString) > 1 Then
+                                If Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(13).Value.ToString) > 1 And Not (Val(dt_g.Rows(i1).Item("g_m")) = 6 And Val(dt_g.Rows(i1).Item("k_m")) = 7 And Val(dt_g.Rows(i1).Item("m_m")) = 1) And Not (Val(dt_g.Rows(i1).Item("g_m")) = 6 And Val(dt_g.Rows(i1).Item("k_m")) = 8 And Val(dt_g.Rows(i1).Item("m_m")) = 1) Then
                                     sql2.Parameters.AddWithValue("@code_m1", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(26).Value.ToString))
                                     sql2.Parameters.AddWithValue("@code_m2", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(27).Value.ToString))
                                     sql2.Parameters.AddWithValue("@code_m3", Val(Form_Kh_Mororetebarat.GridEX1.GetRow(i).Cells(28).Value.ToString))
@@ -470,6 +471,7 @@ Partial Public Class Form_sabt_sanada
 
                     End If
                 Catch ex As Exception
+                    If tf = True Then Exit Function
                 End Try
             Next
         Else
@@ -499,6 +501,8 @@ Partial Public Class Form_sabt_sanada
 
             If str1 <> "" Then
                 str1 = " and (" & str1 & ") "
+            Else
+                Exit Function
             End If
 
             dt = New DataTable
@@ -572,6 +576,7 @@ Partial Public Class Form_sabt_sanada
                     r = r + 1
 
                 Catch ex As Exception
+                    Exit Function
                 End Try
             Next
             objDbfunctions.FunQry("update sanad2 set CodeSEtebar=" & Ser & "  where   salmali='" & id_salmali & "'  " & str1 & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
