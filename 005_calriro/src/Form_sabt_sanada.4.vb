@@ -180,9 +180,9 @@ Partial Public Class Form_sabt_sanada
                     rst.Parameters.AddWithValue("@mab_bas", 0)
 
                     ' The detail code from column 12 is appended to the account code only when
-                    ' column 11 reads as a positive number. For example, "110301" and "7" give
+                    ' column 12 reads as a positive number. For example, "110301" and "7" give
                     ' "1103017".
-                    If Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString) > 0 Then
+                    If Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(12).Value.ToString) > 0 Then
                         rst.Parameters.AddWithValue("@code_h_m", Trim(Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString) + Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(12).Value.ToString)))
                     Else
                         rst.Parameters.AddWithValue("@code_h_m", Trim(Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString)))
@@ -310,7 +310,7 @@ Partial Public Class Form_sabt_sanada
                     rst4.Parameters.AddWithValue("@sharh_articl", shrfish)
                     rst4.Parameters.AddWithValue("@mab_bad", 0)
                     rst4.Parameters.AddWithValue("@mab_bas", Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(3).Value.ToString))
-                    ' As with the first line, the test reads column 11 and the appended detail
+                    ' Here the test reads column 11 and the appended detail
                     ' comes from column 12.
                     If Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString) > 0 Then
                         rst4.Parameters.AddWithValue("@code_h_m", "916002" + Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(12).Value.ToString))
