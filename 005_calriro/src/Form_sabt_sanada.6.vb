@@ -150,6 +150,7 @@ Partial Public Class Form_sabt_sanada
         sharh_r = ""
         If Form_Kh_AsnadVosola.DataGridView1.RowCount > 0 Then
             Dim xi As Integer
+            Dim sumDone As Boolean = False
             For xi = 0 To Form_Kh_AsnadVosola.DataGridView1.RowCount - 1
                 ' Only rows ticked in column 0 produce voucher lines.
                 If Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(0).Value = True Then
@@ -181,9 +182,9 @@ Partial Public Class Form_sabt_sanada
                     ' When samat has SabtTDAsnadV = 1 for this branch, the account line is built
                     ' once from a grouped sum over the whole collection (daryaft2.IdVo =
                     ' TextBoxX1) instead of once per cheque, and that summary query is built and
-                    ' run only while handling grid row 0.
+                    ' run only while handling the first ticked grid row.
                     tr1 = QueryVosolTable(" select SabtTDAsnadV from samat where SabtTDAsnadV =1  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", New SqlParameter("@code_a", If(code_a, "")), New SqlParameter("@code_sh", If(code_sh, "")), New SqlParameter("@code_b", If(code_b, "")), New SqlParameter("@code_da", If(code_da, "")), New SqlParameter("@code_dy", If(code_dy, "")))
-                    If tr1.Rows.Count > 0 And xi = 0 Then
+                    If tr1.Rows.Count > 0 And Not sumDone Then
                         qqq = "  SELECT        code_hasab.code_g, code_hasab.code_k, code_hasab.code_m, code_hasab.code_t, code_hasab.code_t2, code_hasab.code_h, sum(daryaft2.mablag_chek) as mablag_chek  "
                         qqq += " FROM            daryaft1kh INNER JOIN"
                         qqq += "         code_hasab ON daryaft1kh.salmali = code_hasab.salmali AND daryaft1kh.code_g_daryaftkonande = code_hasab.code_g AND daryaft1kh.code_k_daryaftkonande = code_hasab.code_k AND "
@@ -197,7 +198,7 @@ Partial Public Class Form_sabt_sanada
                     If tr1.Rows.Count = 0 Then
                         datable_daryaf = QueryVosolTable(qqq, New SqlParameter("@salmali", CStr(id_salmali)))
                     Else
-                        If xi = 0 Then
+                        If Not sumDone Then
                             datable_daryaf = QueryVosolTable(qqq, New SqlParameter("@salmali", CStr(id_salmali)))
                         End If
                     End If
@@ -277,7 +278,7 @@ Partial Public Class Form_sabt_sanada
                             Cmb2.ExecuteNonQuery()
                             r = r + 1
                         Else
-                            If xi = 0 Then
+                            If Not sumDone Then
                                 Dim Cmb2 As New SqlClient.SqlCommand
                                 Cmb2.Connection = ClsFunction.setcon()
                                 Cmb2.CommandText = "insert into sanad2(salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_mh,sharh_articl,mab_bad,mab_bas,code_h_m,sh_fish,code_a,code_sh,code_b,code_da,code_dy,code_t2,code_goroh,code_zirgoroh,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_h,@code_g,@code_k,@code_m,@code_t,@code_mh,@sharh_articl,@mab_bad,@mab_bas,@code_h_m,@sh_fish,@code_a,@code_sh,@code_b,@code_da,@code_dy,@code_t2,@code_goroh,@code_zirgoroh,@sh_atf,@noe_atf)"
@@ -336,7 +337,7 @@ Partial Public Class Form_sabt_sanada
                     cmb2_2.Parameters.AddWithValue("@sharh_articl", sharh_r)
                     cmb2_2.Parameters.AddWithValue("@mab_bad", Val(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(4).Value.ToString))
                     cmb2_2.Parameters.AddWithValue("@mab_bas", 0)
-                    If Val(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(11).Value.ToString) > 0 Then
+                    If Val(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(13).Value.ToString) > 0 Then
                         cmb2_2.Parameters.AddWithValue("@code_h_m", "916002" & Trim(Form_Kh_AsnadVosola.DataGridView1.GetRow(xi).Cells(13).Value.ToString))
                     Else
                         cmb2_2.Parameters.AddWithValue("@code_h_m", "916002")
@@ -390,6 +391,7 @@ Partial Public Class Form_sabt_sanada
                     Cmb3.Parameters.AddWithValue("@noe_atf", "وصول")
                     Cmb3.ExecuteNonQuery()
                     r = r + 1
+                    sumDone = True
                 End If
             Next
         End If
