@@ -230,7 +230,7 @@ Partial Public Class Form_sabt_sanada
                         com1.Parameters.AddWithValue("@salmali", id_salmali)
                 com1.Parameters.AddWithValue("@code_s", code_s1)
                 com1.Parameters.AddWithValue("@r", r1)
-                        com1.Parameters.AddWithValue("@code_h", Form_tarif_hasab.code_hasab(6, Val(dt.Rows(i).Item(1).ToString()), Val(dt.Rows(i).Item(2).ToString()) + 3, Val(dt.Rows(i).Item(3).ToString()), Val(dt.Rows(i).Item(4).ToString())))
+                        com1.Parameters.AddWithValue("@code_h", Form_tarif_hasab.code_hasab(6, Val(dt.Rows(i).Item(1).ToString()) + 3, Val(dt.Rows(i).Item(2).ToString()), Val(dt.Rows(i).Item(3).ToString()), Val(dt.Rows(i).Item(4).ToString())))
 
                         com1.Parameters.AddWithValue("@code_g", 6)
                         ' The expense ledger code_k is the source code_k plus 3, so a source value
@@ -250,7 +250,7 @@ Partial Public Class Form_sabt_sanada
                         com1.Parameters.AddWithValue("@mab_bad", 0)
                         com1.Parameters.AddWithValue("@mab_bas", Val(dt.Rows(i).Item(10).ToString()) * tabile_arz)
                         ' code_h_m is the account code with code_mh appended as text.
-                        com1.Parameters.AddWithValue("@code_h_m", Form_tarif_hasab.code_hasab(6, Val(dt.Rows(i).Item(1).ToString()), Val(dt.Rows(i).Item(2).ToString()) + 3, Val(dt.Rows(i).Item(3).ToString()), Val(dt.Rows(i).Item(4).ToString())).ToString.Trim() & code_mh)
+                        com1.Parameters.AddWithValue("@code_h_m", Form_tarif_hasab.code_hasab(6, Val(dt.Rows(i).Item(1).ToString()) + 3, Val(dt.Rows(i).Item(2).ToString()), Val(dt.Rows(i).Item(3).ToString()), Val(dt.Rows(i).Item(4).ToString())).ToString.Trim() & code_mh)
                         com1.Parameters.AddWithValue("@sh_fish", "")
 
                         com1.Parameters.AddWithValue("@code_a", set_data.code_a)
@@ -299,7 +299,7 @@ Partial Public Class Form_sabt_sanada
                 ' against 606025.
                 dt = objDbfunctions.FunQry("select name_m from moein_hasab  where code_g=6 and code_k=6 and code_m=25 and  salmali='" & id_salmali & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count < 1 Then
-                    objDbfunctions.FunQry("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje)values('" & id_salmali & "' ,6,6,25,N'تعهدات قطعی سنواتی',N'بدون ماهيت',N'0',N'606025','','0','0','0','0','0','')", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje)values('" & id_salmali & "' ,6,6,25,N'تعهدات قطعی سنواتی',N'بدون ماهيت',N'0',N'606025','','" & set_data.code_a & "','" & set_data.code_sh & "','" & set_data.code_b & "','" & set_data.code_da & "','" & set_data.code_dy & "','')", ClsFunction.DataType.DataTable)
 
                 End If
                 Try
@@ -314,7 +314,7 @@ Partial Public Class Form_sabt_sanada
                     com1.Parameters.AddWithValue("@code_h", "606025")
                     com1.Parameters.AddWithValue("@code_g", 6)
                     com1.Parameters.AddWithValue("@code_k", 6)
-                    com1.Parameters.AddWithValue("@code_m", 0)
+                    com1.Parameters.AddWithValue("@code_m", 25)
 
                     com1.Parameters.AddWithValue("@code_t", 0)
                     com1.Parameters.AddWithValue("@code_mh", 0)
