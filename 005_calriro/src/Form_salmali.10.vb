@@ -10,6 +10,21 @@ Partial Public Class Form_salmali
     Public Sub InsertCodingKh7(ByVal sal As String, ByVal sabt As Boolean, ByVal idsalmai As Integer, ByVal Noe As String, ByVal code_dya As String)
         Dim sqlstr As String = ""
         Dim connectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + set_data.buffer + "\ShaKh" + Noe + "" + sal + ".xls; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim tblGoroh As New DataTable
+        Try
+            Dim chk As New OleDbDataAdapter("Select * From [goroh_hasab$]    ", connectionString)
+            chk.Fill(tblGoroh)
+        Catch ex As Exception
+
+        End Try
+        If tblGoroh.Rows.Count = 0 Then
+            Pmsgbox.ShowMessage(1, "لطفا جهت بروز رسانی کدهای بودجه با شرکت نمونه افزار به شماره تماس 01200000000 تماس بگیرید", _
+    "خطا", MessageBoxButtons.OK, _
+    MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, _
+    MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBoxX3.Focus()
+            Exit Sub
+        End If
         sqlstr &= " delete from  goroh_hasab where code_g=" & 6 & "   and  salmali='" & idsalmai & "'  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dya & "'  "
         sqlstr &= " delete from  kol_hasab where code_g=" & 6 & "   and  salmali='" & idsalmai & "'  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dya & "'  "
         sqlstr &= " delete from  moein_hasab where code_g=" & 6 & "   and  salmali='" & idsalmai & "'  and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dya & "'  "
@@ -317,7 +332,7 @@ Partial Public Class Form_salmali
         If code_dy <> "1" Then
             Dim tbl As New DataTable
 
-            Dim connectionString2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + set_data.buffer + "\InsertCodingSh" + "" + sal + ".xlsx; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+            Dim connectionString2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + set_data.buffer + "\InsertCodingSh" + "" + sal + ".xlsx; Extended Properties='Excel 12.0 Xml; IMEX=1; HDR=YES'"
             tbl.Rows.Clear()
             Dim b As New OleDbDataAdapter("Select * From [kol_hasab$]", connectionString2)
             Try
@@ -504,7 +519,7 @@ Partial Public Class Form_salmali
         If code_dya = "1" Then
             Dim tbl As New DataTable
 
-            Dim connectionString2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + set_data.buffer + "\InsertCodingKh" + "" + sal + ".xlsx; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+            Dim connectionString2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + set_data.buffer + "\InsertCodingKh" + "" + sal + ".xlsx; Extended Properties='Excel 12.0 Xml; IMEX=1; HDR=YES'"
             tbl.Rows.Clear()
             Dim bb As New OleDbDataAdapter("Select * From [moein_hasab$]", connectionString2)
             Try
