@@ -953,7 +953,7 @@ Partial Public Class Form_salmali
                                 " and code_dy='" & set_data.code_dy & "' and salmali=" & idsal & " ", ClsFunction.DataType.DataTable)
 
                             objDbfunctions.FunQry("update budje_pishnahadi_hazinejari" & _
-                                " set mab_motamem=mab_pishnadi+ isnull((select mab_motamem " & _
+                                " set mab_motamem=mab_motamem+ isnull((select mab_motamem " & _
                                 " from budje_pishnahadi_hazinejari  as b " & _
                                 " where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "'" & _
                                 " and code_dy='" & set_data.code_dy & "' and salmali=" & idsal & _
@@ -1055,7 +1055,7 @@ Partial Public Class Form_salmali
 
 
                             objDbfunctions.FunQry("update budje_pishnahadi_hazinejari" & _
-                                " set mab_motamem_p=mab_motamem_p+ isnull((select mab_pishnadi " & _
+                                " set mab_motamem_p=mab_motamem_p+ isnull((select mab_motamem_p " & _
                                 " from budje_pishnahadi_hazinejari  as b " & _
                                 " where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "'" & _
                                 " and code_dy='" & set_data.code_dy & "' and salmali=" & idsal & _
@@ -1065,7 +1065,7 @@ Partial Public Class Form_salmali
                                 " and code_dy='" & set_data.code_dy & "' and salmali=" & idsal & " ", ClsFunction.DataType.DataTable)
 
                             objDbfunctions.FunQry("update budje_pishnahadi_hazinejari" & _
-                                " set mab_motamem_p=mab_motamem_p+ isnull((select mab_pishnadi " & _
+                                " set mab_motamem_p=mab_motamem_p+ isnull((select mab_motamem_p " & _
                                 " from budje_pishnahadi_hazinejari  as b " & _
                                 " where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "'" & _
                                 " and code_dy='" & set_data.code_dy & "' and salmali=" & idsal & _
