@@ -647,6 +647,7 @@ Partial Public Class Form_salmali
             End Try
 
         End If
+        If dtab.Rows.Count = 0 Then Exit Sub
         ' Cheque books for the new year are taken from test_moror_dastachek rows of the source
         ' year. The select list is explicit, so Item(1) to Item(11) follow its order rather than
         ' the table's. Position 0 is salmali, which is replaced by the new year, and code_t2 is
