@@ -111,15 +111,17 @@ Partial Public Class Form_salmali
 
             If CheckBox2.Checked Then
                 ' Keeps the group 8 ledger 3 sub-ledgers and their boje lines; every other budget
-                ' line of the year goes.
+                ' line of the year for this unit goes.
                 query &= " delete  from tafsili_hasab2 where  ((code_g='8' and code_k<>'3') or code_g='7') and      salmali='" & idsalmai & "' and code_a='" & set_data.code_a & "' " & _
                  " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
-                query &= " delete from boje where  salmali='" & idsalmai & "' and not(code_g='8' and code_k='3')  "
+                query &= " delete from boje where  salmali='" & idsalmai & "' and not(code_g='8' and code_k='3') and code_a='" & set_data.code_a & "' " & _
+                 " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
             Else
                 query &= " delete  from tafsili_hasab2 where  (code_g='8' or code_g='7') and      salmali='" & idsalmai & "' and code_a='" & set_data.code_a & "' " & _
                  " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
-                ' Without CheckBox2, every boje row of the year is removed.
-                query &= " delete from boje where  salmali='" & idsalmai & "'  "
+                ' Without CheckBox2, every boje row of the year for this unit is removed.
+                query &= " delete from boje where  salmali='" & idsalmai & "' and code_a='" & set_data.code_a & "' " & _
+                 " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' "
             End If
 
         End If
@@ -134,10 +136,9 @@ Partial Public Class Form_salmali
         End If
 
 
-        ' All queued deletes go to the database in one call, before the workbook is opened. If the
-        ' file or a sheet cannot be read afterwards, the rows are already gone. When no mode block
-        ' above matched, query is still the empty string here.
-        objDbfunctions.FunQry(query, ClsFunction.DataType.DataTable)
+        ' All queued deletes go to the database in one call, once the goroh_hasab sheet has been
+        ' read and found non-empty. If a later sheet cannot be read, the rows are already gone.
+        ' When no mode block above matched, query is still the empty string there.
 
         ' ACE opens the file named sal in set_data.buffer as an Excel 8.0 workbook. HDR=YES takes
         ' the first row as column names, and IMEX=1 reads mixed-type columns as text.
@@ -153,6 +154,7 @@ Partial Public Class Form_salmali
         da1.Fill(Dt_buf)
 
         If Dt_buf.Rows.Count > 0 Then
+            objDbfunctions.FunQry(query, ClsFunction.DataType.DataTable)
             For y As Integer = 0 To Dt_buf.Rows.Count - 1 Step 1
                 Dim cmd As New SqlCommand
                 cmd.Connection = ClsFunction.setcon()
@@ -188,8 +190,7 @@ Partial Public Class Form_salmali
 
         Else
             ' Only an empty goroh_hasab sheet aborts the import; empty later sheets are just
-            ' skipped. The deletes have already run by now, so the cleared groups stay absent
-            ' until an import succeeds.
+            ' skipped. The deletes have not run yet, so the existing coding stays in place.
             Pmsgbox.ShowMessage(1, "لطفا جهت بروز رسانی کدهای بودجه با شرکت پشتیبان به شماره تماس 02100000000 تماس بگیرید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBoxX3.Focus()
             Exit Sub
@@ -197,7 +198,8 @@ Partial Public Class Form_salmali
 
 
         ' Rows.Clear keeps the columns, and each later Fill adds the next sheet's columns to the
-        ' same table. A column name present in an earlier sheet but missing from the current one
+        ' same table (NoeEtebar and NoeMasraf are dropped before the tafsili_hasab2 sheet). A
+        ' column name present in an earlier sheet but missing from the current one
         ' reads as DBNull, an empty string through ToString, instead of throwing.
         Dt_buf.Rows.Clear()
 
@@ -374,6 +376,8 @@ Partial Public Class Form_salmali
 
         'tafsili2 ************************************************************************************************************************************
 
+        If Dt_buf.Columns.Contains("NoeEtebar") Then Dt_buf.Columns.Remove("NoeEtebar")
+        If Dt_buf.Columns.Contains("NoeMasraf") Then Dt_buf.Columns.Remove("NoeMasraf")
         da1 = New OleDb.OleDbDataAdapter("Select * From [tafsili_hasab2$]", buf_sourceoledbPath)
         da1.Fill(Dt_buf)
         If Dt_buf.Rows.Count > 0 Then
@@ -403,9 +407,8 @@ Partial Public Class Form_salmali
                 cmd.Parameters.AddWithValue("@code_boje", Trim(Dt_buf.Rows(y)("code_boje").ToString))
                 cmd.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
 
-                ' Dt_buf still carries the tafsili_hasab sheet's columns. So this fallback fires
-                ' only when neither sheet has NoeEtebar and NoeMasraf. If only the earlier sheet
-                ' had them, the values arrive as empty strings rather than 0.
+                ' The earlier sheets' NoeEtebar and NoeMasraf are dropped before this sheet is
+                ' read, so this fallback fires whenever the tafsili_hasab2 sheet lacks them.
                 Try
                     cmd.Parameters.AddWithValue("@NoeEtebar", Dt_buf.Rows(y)("NoeEtebar").ToString)
                     cmd.Parameters.AddWithValue("@NoeMasraf", Trim(Dt_buf.Rows(y)("NoeMasraf").ToString))
@@ -534,7 +537,7 @@ Partial Public Class Form_salmali
         Dim datv4 As OleDb.OleDbDataAdapter
         ' One Try covers every dependent-group sheet. An exception outside the per-row Try blocks,
         ' such as a missing V2 sheet, stops all later sheets, including the TV links and the
-        ' noe_vabaste updates. Rows already inserted remain.
+        ' noe_vabaste updates, and is reported. Rows already inserted remain.
         Try
 
             'veagozari groh ************************************************************************************************************************************
@@ -841,7 +844,7 @@ Partial Public Class Form_salmali
                 Next
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         ' Option Compare Text makes these string tests case-insensitive. Val stops at the first
