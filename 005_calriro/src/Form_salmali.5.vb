@@ -23,7 +23,7 @@ Partial Public Class Form_salmali
                 TextBoxX4.Text = Trim(dtkh1.Rows(0).Item(2).ToString)
                 TextBoxX2.Text = shorot
             End If
-            If Val(TextBoxX1.Text) = 0 Then
+            If dtkh1.Rows.Count < 1 OrElse Val(TextBoxX1.Text) = 0 Then
                 Pmsgbox.ShowMessage(1, "سال مالی در سیستم مالی شهرداری تعریف نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBoxX1.Focus()
                 TestSabt = False
@@ -276,6 +276,9 @@ tayid1:
                 Try
                     cm_1.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
 
                 End Try
 
@@ -295,6 +298,9 @@ tayid1:
                 Try
                     cm_2.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
                 End Try
 
 
@@ -314,6 +320,9 @@ tayid1:
                 Try
                     cm_3.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
 
                 End Try
 
@@ -334,6 +343,9 @@ tayid1:
                 Try
                     cm_4.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
                 End Try
                 If set_narmafzar.NoeMali = 3 Then
 
@@ -415,6 +427,9 @@ tayid1:
             Try
                 cm_.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TestSabt = False
+                Exit Sub
             End Try
             Dim dt1 As New DataTable
             dt1 = objDbfunctions.FunQry(" select * from samat ", ClsFunction.DataType.DataTable)
@@ -696,6 +711,9 @@ tayid1:
                 Try
                     cm.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
                 End Try
             Else
                 Pmsgbox.ShowMessage(1, "برای سال مالی مورد نظر سند حسابداری ثبت شده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -706,6 +724,9 @@ tayid1:
                 Try
                     cm.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TestSabt = False
+                    Exit Sub
                 End Try
             End If
             If alldeh = False Then
