@@ -29,6 +29,17 @@ Partial Public Class ClsFunction
         Return con
     End Function
 
+    ''' <summary>
+    ''' The server's host in a connection's data source: the text before the first backslash, or all
+    ''' of it when there is none; a local alias counts as this computer.
+    ''' </summary>
+    Public Shared Function ServerHost(ByVal dataSource As String) As String
+        Dim host As String = dataSource
+        If host.IndexOf("\") >= 0 Then host = host.Substring(0, host.IndexOf("\"))
+        If host = "." OrElse host = "(local)" OrElse host = "localhost" Then host = My.Computer.Name
+        Return host
+    End Function
+
     ''' <summary>The company database.</summary>
     Public Shared Function setcon() As SqlConnection
         Return Opened(Fensaro.set_data.con)

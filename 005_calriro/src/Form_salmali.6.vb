@@ -101,18 +101,19 @@ Partial Public Class Form_salmali
                 ' The backup always runs before del_salmali. Any failure while building the path
                 ' or running BACKUP is swallowed, so the year is deleted whether or not a .bak
                 ' file was written.
-                If Not Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                    ' The server's host is the DataSource text before the first backslash. If that
+                If Not ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) = My.Computer.Name Then
+                    ' The server's host is the DataSource text before the first backslash, or all
+                    ' of it when there is none; a local alias counts as this computer. If that
                     ' host is not this computer, the file is written to its share by UNC path. The
                     ' date parts read characters 1–4, 6–7 and 9–10 of date_roze, so "yyyy?mm?dd"
                     ' gives "yyyy_mm_dd".
-                    sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                    sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_dataMali\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                 Else
                     sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                 End If
             Else
-                If Not Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                    sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                If Not ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) = My.Computer.Name Then
+                    sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_data\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                 Else
                     sqlNewDB = "Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\" & "DeleteSalMali" & Replace(Me.TextBoxX1.Text, "'", "''") & "_" & set_data.code_dy & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                 End If
