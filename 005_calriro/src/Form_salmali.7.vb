@@ -11,6 +11,7 @@ Partial Public Class Form_salmali
     Inherits System.Windows.Forms.Form
 
     Public Sub del_salmali()
+        If Trim(TextBoxX1.Text) Like "*[!0-9]*" Then Exit Sub
         objDbfunctions.FunQry(" delete from sal_mali where   code='" & Trim(TextBoxX1.Text) & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
         objDbfunctions.FunQry(" delete from moshakhasat_bank where   salmali='" & Trim(TextBoxX1.Text) & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
         objDbfunctions.FunQry(" delete from kol_hasab where   salmali='" & Trim(TextBoxX1.Text) & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
