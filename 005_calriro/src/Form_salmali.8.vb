@@ -40,6 +40,9 @@ Partial Public Class Form_salmali
             Try
                 daTemp.Fill(DsTemp, "sal_mali2")
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBoxX3.Clear()
+                TextBoxX4.Clear()
             End Try
 
             Try
