@@ -31,11 +31,13 @@ Partial Public Class Form_salmali
                 Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
-            objDbfunctions.FunQry_sys(" delete from  FrmFlag where  CodeKarbar='" & set_data.code & "' and  FrmName='FormMali' and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "'  and  code_b='" & set_data.code_b & "'  and code_da='" & set_data.code_da & "' and  code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            If Form_entakhab_shand_a1.Visible = False Then
+                objDbfunctions.FunQry_sys(" delete from  FrmFlag where  CodeKarbar='" & set_data.code & "' and  FrmName='FormMali' and  salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "'  and  code_b='" & set_data.code_b & "'  and code_da='" & set_data.code_da & "' and  code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+            End If
 
             ' When Form_entakhab_shand_a1 is open, the pick only fills that form and returns. The
             ' session year, the display units and the views stay as they were, and the FrmFlag row
-            ' deleted above is not written back on this path.
+            ' is left as it was on this path.
             If Form_entakhab_shand_a1.Visible = True Then
                 Form_entakhab_shand_a1.id_salmali = RTrim(DataGridView1.CurrentRow.Cells(0).Value)
                 ' Tsal gets the first four characters of column 2. For example, "1401/01/01" shows
