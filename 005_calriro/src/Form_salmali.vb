@@ -262,10 +262,10 @@ Partial Public Class Form_salmali
                 End If
                 ' This call needs NoeMali to be 3, and needs the four characters of trimmed
                 ' TextBoxX3 that start at its second character to equal one of the two listed
-                ' values. For "A1234" that gives "1234". Or and And do not short-circuit, so both
-                ' Substring calls always run. Trimmed text shorter than five characters throws
-                ' ArgumentOutOfRangeException even when NoeMali is not 3.
-                If (TextBoxX3.Text.Trim().Substring(1, 4) = "1399" Or TextBoxX3.Text.Trim().Substring(1, 4) = "1400") And set_narmafzar.NoeMali = 3 Then
+                ' values. For "A1234" that gives "1234". NoeMali and the length are checked first,
+                ' so the Substring calls run only when NoeMali is 3 and the trimmed text has at
+                ' least five characters. Shorter text skips the call.
+                If set_narmafzar.NoeMali = 3 AndAlso TextBoxX3.Text.Trim().Length >= 5 AndAlso (TextBoxX3.Text.Trim().Substring(1, 4) = "1399" Or TextBoxX3.Text.Trim().Substring(1, 4) = "1400") Then
                     ' The call runs after the budget shares are inserted. It gets the salmali from
                     ' TextBoxX1 and the same four characters, each passed through Val and then
                     ' CInt.
