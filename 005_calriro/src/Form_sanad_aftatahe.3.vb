@@ -205,7 +205,7 @@ Partial Public Class Form_sanad_aftatahe
                 Next
             End If
             '----------------------------------------shar---------------------------------------
-            dta = objDbfunctions.FunQry("SELECT * from sharh   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_sh not in (SELECT code_sh from sharh   where   salmali='" & Val(set_data.id_salmali) & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "')", DataType.DataTable)
+            dta = objDbfunctions.FunQry("SELECT * from sharh   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'and code_a='" & code_a & "'  and code_sha='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_sh not in (SELECT code_sh from sharh   where   salmali='" & Val(set_data.id_salmali) & "'and code_a='" & code_a & "'  and code_sha='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "')", DataType.DataTable)
             If dta.Rows.Count > 0 Then
                 For i = 0 To dta.Rows.Count - 1
 
@@ -234,15 +234,15 @@ Partial Public Class Form_sanad_aftatahe
                         cmd7.Connection = setcon()
                         cmd7.CommandText = "insert into boje(salmali,code_g,code_k,code_m,code_t,mab_m,mab_af,mab_ka,code_h,fahal,code_a,code_sh,code_b,code_da,code_dy,sabt_b,sabt_m)values(@salmali,@code_g,@code_k,@code_m,@code_t,@mab_m,@mab_af,@mab_ka,@code_h,@fahal,@code_a,@code_sh,@code_b,@code_da,@code_dy,@sabt_b,@sabt_m)"
                         cmd7.Parameters.AddWithValue("@salmali", Val(set_data.id_salmali))
-                        cmd7.Parameters.AddWithValue("@code_g", Val(dta.Rows(i).Item(2).ToString))
-                        cmd7.Parameters.AddWithValue("@code_k", Val(dta.Rows(i).Item(3).ToString))
-                        cmd7.Parameters.AddWithValue("@code_m", Val(dta.Rows(i).Item(4).ToString))
-                        cmd7.Parameters.AddWithValue("@code_t", Val(dta.Rows(i).Item(5).ToString))
+                        cmd7.Parameters.AddWithValue("@code_g", Val(dta.Rows(i).Item("code_g").ToString))
+                        cmd7.Parameters.AddWithValue("@code_k", Val(dta.Rows(i).Item("code_k").ToString))
+                        cmd7.Parameters.AddWithValue("@code_m", Val(dta.Rows(i).Item("code_m").ToString))
+                        cmd7.Parameters.AddWithValue("@code_t", Val(dta.Rows(i).Item("code_t").ToString))
                         cmd7.Parameters.AddWithValue("@mab_m", 0)
                         cmd7.Parameters.AddWithValue("@mab_af", 0)
                         cmd7.Parameters.AddWithValue("@mab_ka", 0)
-                        cmd7.Parameters.AddWithValue("@code_h", Trim(dta.Rows(i).Item(1).ToString))
-                        cmd7.Parameters.AddWithValue("@fahal", dta.Rows(i).Item(13))
+                        cmd7.Parameters.AddWithValue("@code_h", Trim(dta.Rows(i).Item("code_h").ToString))
+                        cmd7.Parameters.AddWithValue("@fahal", dta.Rows(i).Item("fahal"))
                         cmd7.Parameters.AddWithValue("@code_a", code_a)
                         cmd7.Parameters.AddWithValue("@code_sh", code_sh)
                         cmd7.Parameters.AddWithValue("@code_b", code_b)
@@ -250,6 +250,7 @@ Partial Public Class Form_sanad_aftatahe
                         cmd7.Parameters.AddWithValue("@code_dy", code_dy)
                         cmd7.Parameters.AddWithValue("@sabt_b", 0)
                         cmd7.Parameters.AddWithValue("@sabt_m", 0)
+                        cmd7.ExecuteNonQuery()
 
                     Next
                 End If
@@ -1374,10 +1375,10 @@ b2:
         End If
 
 
-        ' The issued-cheque sections lie outside the single-match check. Their deletes use only
-        ' the current year, so they always run. The copies then read dtab.Rows(0): with no
-        ' matching prior year that access throws and the empty Catch ends the section before
-        ' anything is inserted. With several matches the first row is used.
+        ' The issued-cheque sections lie outside the single-match check. With no matching prior
+        ' year sabt_k returns here, so nothing is deleted or copied. With several matches the
+        ' first row is used.
+        If dtab.Rows.Count = 0 Then Exit Sub
         r = 1
         '--------------------------pardakht-----------------------------------
         Try
