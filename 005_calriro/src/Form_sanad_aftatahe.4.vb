@@ -116,7 +116,7 @@ Partial Public Class Form_sanad_aftatahe
     End Sub
     Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp, TextBoxX1.KeyUp, BindingNavigator1.KeyUp, TextBoxX2.KeyUp, ButtonX3.KeyUp, ButtonX1.KeyUp
         If e.KeyCode = Keys.F4 Then
-            sabt()
+            SaveToolStripButton_Click(sender, EventArgs.Empty)
         End If
         If e.KeyCode = Keys.F8 Then
             b_sabt()
