@@ -151,8 +151,10 @@ Public Class Form_Taraze_Kol
         TextBox6.Clear()
         TextBox7.Clear()
         TextBox8.Clear()
-        ' Clearing TextBox9 also empties TextBox10 through TextBox9_TextChanged.
+        ' Clearing TextBox9 also empties TextBox10 through TextBox9_TextChanged, but an already
+        ' empty TextBox9 raises no TextChanged, so TextBox10 is cleared here as well.
         TextBox9.Clear()
+        TextBox10.Clear()
 
 
         TextBox5.Focus()

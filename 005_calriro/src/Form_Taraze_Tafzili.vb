@@ -147,6 +147,7 @@ Public Class Form_Taraze_Tafzili
         TextBox7.Clear()
         TextBox8.Clear()
         TextBox9.Clear()
+        TextBox10.Clear()
         TextBox5.Focus()
         ' Items(3) is the last voucher-type entry. This assumes ComboBox2 holds at least four
         ' items.
@@ -548,6 +549,7 @@ Public Class Form_Taraze_Tafzili
         TextBox7.Clear()
         TextBox8.Clear()
         TextBox9.Clear()
+        TextBox10.Clear()
         TextBox5.Focus()
         Try
             ' Items(3) throws if ComboBox2 has fewer than four entries. The Try keeps that from
