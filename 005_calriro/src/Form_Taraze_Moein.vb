@@ -164,6 +164,7 @@ Public Class Form_Taraze_Moein
         ' Setting SelectedIndex raises SelectedIndexChanged whenever the index changes, and that
         ' rebuilds ComboBox2's items.
         ComboBox4.SelectedIndex = 0
+        ComboBox2.Text = Trim(ComboBox2.Items.Item(3))
         TextBox5.Focus()
 
     End Sub

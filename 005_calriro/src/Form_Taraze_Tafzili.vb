@@ -157,6 +157,7 @@ Public Class Form_Taraze_Tafzili
         ' Setting the index, not only the text, raises SelectedIndexChanged when the index
         ' actually changes, and that handler rebuilds ComboBox2.
         ComboBox4.SelectedIndex = 0
+        ComboBox2.Text = Trim(ComboBox2.Items(3))
         ComboBox1.Focus()
         ' When the index changes this runs ComboBox1_SelectedIndexChanged, which disables or
         ' enables TextBoxX1 and TextBoxX4 and clears the account boxes again.
