@@ -185,7 +185,9 @@ Public Class Form_Taraze_Moein
         ' gives "1,234,567". With only # placeholders, a value of 0 formats to an empty string, so
         ' entering 0 clears both amount boxes. MaxLength 30 caps the entry at 23 digits plus 7
         ' commas, which stays inside Decimal's range.
-        TextBox9.Text = Format(CDec(Replace(TextBox9.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        Dim amount As Decimal
+        If Not Decimal.TryParse(Replace(TextBox9.Text, ",", ""), amount) Then Exit Sub
+        TextBox9.Text = Format(amount, "###,###,###,###,###,###,###,###")
         ' Reformatting replaces the text, so the caret is moved back to the end to keep typing
         ' from landing mid-number.
         TextBox9.SelectionStart = Len(TextBox9.Text)
@@ -197,7 +199,9 @@ Public Class Form_Taraze_Moein
         If Trim(Replace(TextBox10.Text, ",", "")) = "" Then
             Exit Sub
         End If
-        TextBox10.Text = Format(CDec(Replace(TextBox10.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        Dim amount As Decimal
+        If Not Decimal.TryParse(Replace(TextBox10.Text, ",", ""), amount) Then Exit Sub
+        TextBox10.Text = Format(amount, "###,###,###,###,###,###,###,###")
         TextBox10.SelectionStart = Len(TextBox10.Text)
 
     End Sub

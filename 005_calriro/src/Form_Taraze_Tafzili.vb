@@ -186,8 +186,9 @@ Public Class Form_Taraze_Tafzili
     ''' again, but the second pass gives the same string, so it settles.
     ''' </summary>
     Private Sub TextBox9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox9.TextChanged
-        If Replace(TextBox9.Text, ",", "") <> "" Then
-            TextBox9.Text = Format(CDec(Replace(TextBox9.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        Dim amount As Decimal
+        If Decimal.TryParse(Replace(TextBox9.Text, ",", ""), amount) Then
+            TextBox9.Text = Format(amount, "###,###,###,###,###,###,###,###")
         End If
         ' Assigning Text moves the caret to the start. This puts it back at the end so typing can
         ' continue.
@@ -197,8 +198,9 @@ Public Class Form_Taraze_Tafzili
     End Sub
 
     Private Sub TextBox10_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox10.TextChanged
-        If Replace(TextBox10.Text, ",", "") <> "" Then
-            TextBox10.Text = Format(CDec(Replace(TextBox10.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        Dim amount As Decimal
+        If Decimal.TryParse(Replace(TextBox10.Text, ",", ""), amount) Then
+            TextBox10.Text = Format(amount, "###,###,###,###,###,###,###,###")
         End If
         TextBox10.SelectionStart = Len(TextBox10.Text)  'set cursor at end of the text
     End Sub
