@@ -634,13 +634,13 @@ Public Class Form_Taraze_Tafzili
             If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items(1)) Then
             Form_Show_Taraz2.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz2.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz2.DataGridView1, "")
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items(2)) Then
             Form_Show_Taraz6.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz6.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz6.DataGridView1, "")
         ElseIf Trim(ComboBox4.Text) = Trim(ComboBox4.Items(3)) Then
             Form_Show_Taraz8.db_show()
-            If Form_Show_Taraz4.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz4.DataGridView1, "")
+            If Form_Show_Taraz8.DataGridView1.Rows.Count > 0 Then ClsFunction.ExportToExcelKoli(Form_Show_Taraz8.DataGridView1, "")
         Else
         End If
     End Sub
