@@ -155,6 +155,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
         ' ComboBox1 index 0 prints the level-1 detail title and index 1 the level-2 title. Any
@@ -213,6 +216,9 @@ Partial Public Class Form_Show_Taraz2
             rp.RecordSelectionFormula = "({taraz.mab_bad}<>0 or {taraz.mab_bas}<>0 or {taraz.mab_bada}<>0 or {taraz.mab_basa}<>0 ) " & k
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
         If Form_Taraze_Tafzili.Visible And Form_Taraze_Tafzili.ComboBox1.SelectedIndex = 1 Then
@@ -270,6 +276,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
         If Form_Taraze_Jame.Visible Then
@@ -335,6 +344,9 @@ Partial Public Class Form_Show_Taraz2
             rp.RecordSelectionFormula = "({taraz.mab_bad}<>0 or {taraz.mab_bas}<>0 or {taraz.mab_bada}<>0 or {taraz.mab_basa}<>0 ) " & k
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
 
@@ -401,6 +413,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
         If Form_Taraze_Vabaste11.Visible Then
@@ -483,6 +498,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
 
     End Sub
