@@ -130,4 +130,24 @@ Public Class TrialBalanceTests
             Assert.True(shown = "True " & first & " " & set_data.date_roze & " []", shown & " / " & String.Join(" / ", seen))
         End Using
     End Sub
+
+    ' "تراز کل": an amount pasted with its unit into the amount box (paste passes by the key filter)
+    ' is no amount bound, so the balance lists every general account of the year's vouchers.
+    <Fact>
+    Public Sub GeneralTrialBalanceTakesAPastedAmount()
+        Using w = AccountingWindow.Open()
+            Seed(set_data.id_salmali)
+            Dim listed As String = ""
+            Dim seen = ClickThrough(w.Item("ButtonItem25"),
+                Sub(f)
+                    TypeIn(f, "TextBox9", "6000 ریال")
+                    Press(f, "ToolStripButton3")
+                End Sub,
+                Sub(t)
+                    Press(t, "ButtonX1")
+                    listed = String.Join(";", Rows(Ctl(Of DataGridView)(t, "DataGridView1")).Select(Function(r) String.Join(" ", r)))
+                End Sub)
+            Assert.True(listed.Contains("101") And listed.Contains("801"), listed & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
 End Class
