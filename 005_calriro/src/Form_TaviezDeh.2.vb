@@ -50,6 +50,8 @@ Partial Public Class Form_TaviezDeh
         Try
             Conbak.ChangeDatabase("FENSAROAllBak")
         Catch ex As Exception
+            SplashScreen1.Close()
+            Throw
         End Try
 
         CmdCodeMaraz0 = New SqlDataAdapter("select * from amzakonadegan  " & _
