@@ -91,6 +91,38 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
+    ' A village chosen in the list of "مدیریت دهیاری" shows its own details, also after a village of
+    ' another rural district with the same village code was chosen.
+    <Fact>
+    Public Sub ChosenVillageShowsItsOwnDetails()
+        ClearVillage()
+        Rights = set_data.dtab
+        Exec("insert into astan (code_a,name_a) values ('71',N'استان آزمون'); insert into shahrastan (code_a,code_sh,name_sh) values ('71','72',N'شهرستان آزمون'); insert into bakhsh (code_a,code_sh,code_b,name_b) values ('71','72','73',N'بخش آزمون')")
+        For Each v In {({"74", "دهستان یک", "دهیاری یک", "1111"}), ({"76", "دهستان دو", "دهیاری دو", "2222"})}
+            Exec("insert into dahastan (code_a,code_sh,code_b,code_da,name_da) values ('71','72','73',@da,@nda)", args:={"@da", v(0), "@nda", v(1)})
+            Exec("insert into dehyari (code_a,code_sh,code_b,code_da,code_dy,name_dy,tel,codeing_p,Sabt,Bostan,AtashNeshani,GameZobale,HamleZpbale,GolzarShohada,Aramestan,Gasalkhane) values ('71','72','73',@da,'75001',@n,@t,0,1,'0','0','0','0','0','0','0')", args:={"@da", v(0), "@n", v(2), "@t", v(3)})
+        Next
+        Try
+            Using w = AccountingWindow.Open()
+                Dim shown As New List(Of String)
+                Dim seen = ClickThrough(w.Item("مشخصاتشرکتToolStripMenuItem"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        For Each da In {"74", "76"}
+                            Dim r = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Trim(x.Cells(0).Value & "") = "75001" AndAlso Trim(x.Cells(9).Value & "") = da)
+                            g.CurrentCell = r.Cells(1)
+                            Raise(g, "OnCellClick", New DataGridViewCellEventArgs(1, r.Index))
+                            shown.Add(String.Join(" ", {"TextBox7", "TextBox10", "TextBox12"}.Select(Function(b) Ctl(Of Control)(f, b).Text)))
+                        Next
+                    End Sub)
+                Assert.Equal({"74 دهیاری یک 1111", "76 دهیاری دو 2222"}, shown.ToArray())
+            End Using
+        Finally
+            ClearVillage()
+            set_data.dtab = Rights
+        End Try
+    End Sub
+
     ' Item 8: the approved current expense of a village's account (its expense group 7, a service
     ' function, code_k 2: code_k 1 has no related level in a village) is typed into its related sub-group (Form_Budget_M_Hazine_JariE99, column 11 of the approved expense
     ' window); registering the approved budget issues its voucher, which debits the approved revenue
