@@ -17,7 +17,7 @@ Partial Public Class Form_Tarif_Deh
 
     ''' <summary>
     ''' Shared function keys: F2 reset, F4 sabt, F5 del, F11 jumps to the code search box, F12
-    ''' entakhab. Errors from F12 are ignored.
+    ''' entakhab. Errors from F12 are shown.
     ''' </summary>
     Private Sub BindingNavigator1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp, TextBox7.KeyUp, TextBox5.KeyUp, TextBox3.KeyUp, TextBox10.KeyUp, TextBox9.KeyUp, ButtonX4.KeyUp, ButtonX1.KeyUp, ButtonX2.KeyUp, ButtonX3.KeyUp, ButtonX5.KeyUp, ButtonX6.KeyUp, TextBox16.KeyUp, TextBox15.KeyUp, TextBox13.KeyUp, TextBox12.KeyUp, TextBox11.KeyUp, TextBox14.KeyUp, CheckBox1.KeyUp, BindingNavigator2.KeyUp
         If e.KeyCode = Keys.F2 Then
@@ -38,7 +38,7 @@ Partial Public Class Form_Tarif_Deh
             Try
                 entakhab()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class Form_Tarif_Deh
             Try
                 entakhab()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
