@@ -107,13 +107,13 @@ Partial Public Class Form_Tarif_Deh
 
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
-        ' Enter opens the current row. A failure in entakhab is swallowed, and the grid stays as
-        ' it is.
+        ' Enter opens the current row. A failure in entakhab is shown, and the grid stays as it
+        ' is.
         If e.KeyCode = Keys.Enter Then
             Try
                 entakhab()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
