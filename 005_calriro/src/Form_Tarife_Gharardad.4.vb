@@ -49,7 +49,8 @@ Partial Public Class Form_Tarife_Gharardad
                 Try
                     cmd1.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
                 ' Unlocks the statement fields so the reverted statement can be edited. The next
                 ' row change in GridEX1 locks them again.
