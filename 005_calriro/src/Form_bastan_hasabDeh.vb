@@ -339,6 +339,8 @@ Public Class Form_bastan_hasabDeh
                             Try
                                 cmd_s2.ExecuteNonQuery()
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                Exit Sub
                             End Try
                         Next
                         ' sabt_g is set to 1 on every voucher of the unit and year, and b_sabt
