@@ -172,6 +172,32 @@ Public Class JobTests
         Assert.False(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=502 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
     End Sub
 
+    ' A voucher ticked in the list but deleted since (by another user) is passed over, and the
+    ' other ticked voucher is still unposted.
+    <Fact>
+    Public Sub VoucherDeletedAfterListingIsPassedOverWhenUnposting()
+        SeedVoucher(506, 1000, posted:=True)
+        SeedVoucher(507, 2000, posted:=True)
+        Dim f As New Form_bargash_sabt_asnad
+        Try
+            Showing(f)
+            Ctl(Of RadioButton)(f, "RadioButton1").Checked = True
+            Ctl(Of Control)(f, "TextBox1").Text = "506"
+            Ctl(Of Control)(f, "TextBox2").Text = "507"
+            Ctl(Of Button)(f, "ButtonX1").PerformClick()
+            Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+            Assert.Equal(2, grid.Rows.Count)
+            For Each row As DataGridViewRow In grid.Rows
+                row.Cells(2).Value = True
+            Next
+            Exec("delete from sanad1 where salmali=@y and code_s=506 and code_dy='0'; delete from sanad2 where salmali=@y and code_s=506 and code_dy='0'", args:={"@y", Year})
+            Dim seen = AnsweringYes(Sub() Ctl(Of Button)(f, "Button3").PerformClick())
+            Assert.False(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=507 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' Numbering by date (ButtonX3: SplashScreen1 noe 14 runs ShomreDate): from the start number
     ' typed, the vouchers take numbers in date order, their lines with them.
     <Fact>
