@@ -130,8 +130,8 @@ Public Class Form_chape_sanad_hazineh
     End Sub
 
     Private Sub ComboBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox7.KeyDown
-        ' Enter jumps to the print button unless the sixth item (index 5) is chosen.
-        If e.KeyCode = Keys.Enter And Trim(ComboBox7.Text) <> Trim(ComboBox7.Items(5)) Then
+        ' Enter jumps to the print button for every format.
+        If e.KeyCode = Keys.Enter Then
             Me.ActiveControl = BindingNavigator1
             Me.PrintToolStripButton.Select()
         End If
