@@ -487,6 +487,8 @@ Partial Public Class Form_sanad_ha1a
                     ' One collated copy, pages 1 to 100000, so every page of the voucher is
                     ' printed.
                     repr.PrintToPrinter(1, True, 1, 100000)
+                    repr.Close()
+                    repr.Dispose()
 
                 Else
                     Form_gozaresh.ShowDialog()

@@ -636,6 +636,8 @@ Partial Public Class Form_sanad_ha1a
                 Form_gozaresh.CrystalReportViewer1.ReportSource = P
                 If ChapMostagim = True Then
                     CType(P, CrystalDecisions.CrystalReports.Engine.ReportDocument).PrintToPrinter(1, True, 1, 100000)
+                    P.Close()
+                    P.Dispose()
                     Exit Sub
                 End If
                 Form_gozaresh.ShowDialog()

@@ -942,6 +942,8 @@ b1:
                     ' Prints one copy, collated, pages 1 to 100000, so any realistic report prints
                     ' in full.
                     rpt.PrintToPrinter(1, True, 1, 100000)
+                    rpt.Close()
+                    rpt.Dispose()
                 Else
                     Form_gozaresh.ShowDialog()
 
