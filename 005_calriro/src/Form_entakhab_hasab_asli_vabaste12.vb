@@ -188,14 +188,14 @@ Public Class Form_entakhab_hasab_asli_vabaste12
                     ' emptied.
                     If Form_Daftare_Hesab.g > 0 Then
                         If Form_Daftare_Hesab.cm1 > 0 Then
-                            Form_Daftare_Hesab.TextBox5.Text = Trim(objDbfunctions.FunQry("select code_boje from zirgroh_vabaste     where  code_groh  =" & Form_Daftare_Hesab.g & "  and  code_m  =" & Form_Daftare_Hesab.z & "  and  code_m1  =" & Form_Daftare_Hesab.cm1 & "  and  code_m2  =" & Form_Daftare_Hesab.cm2 & "  and  code_m3  =" & Form_Daftare_Hesab.cm3 & "  and  salmali  =" & id_salmali & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.String))
+                            Form_Daftare_Hesab.TextBox5.Text = Trim(objDbfunctions.FunQry("select top 1 code_boje from zirgroh_vabaste     where  code_groh  =" & Form_Daftare_Hesab.g & "  and  code_m  =" & Form_Daftare_Hesab.z & "  and  code_m1  =" & Form_Daftare_Hesab.cm1 & "  and  code_m2  =" & Form_Daftare_Hesab.cm2 & "  and  code_m3  =" & Form_Daftare_Hesab.cm3 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by case when salmali=" & id_salmali & " then 0 else 1 end, salmali desc ", ClsFunction.DataType.String))
                         Else
                             ' Without code_m1, the linked code is the group and subgroup numbers
                             ' joined as text, so g=3 and z=12 give "312".
                             Form_Daftare_Hesab.TextBox5.Text = Form_Daftare_Hesab.g.ToString & Form_Daftare_Hesab.z.ToString
 
                         End If
-                        Form_Daftare_Hesab.TextBox6.Text = Trim(objDbfunctions.FunQry("select name_m from zirgroh_vabaste  where     code_groh  =" & Form_Daftare_Hesab.g & "  and  code_m  =" & Form_Daftare_Hesab.z & "  and  code_m1  =" & Form_Daftare_Hesab.cm1 & "  and  code_m2  =" & Form_Daftare_Hesab.cm2 & "  and  code_m3  =" & Form_Daftare_Hesab.cm3 & "  and  salmali  =" & id_salmali & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.String))
+                        Form_Daftare_Hesab.TextBox6.Text = Trim(objDbfunctions.FunQry("select top 1 name_m from zirgroh_vabaste  where     code_groh  =" & Form_Daftare_Hesab.g & "  and  code_m  =" & Form_Daftare_Hesab.z & "  and  code_m1  =" & Form_Daftare_Hesab.cm1 & "  and  code_m2  =" & Form_Daftare_Hesab.cm2 & "  and  code_m3  =" & Form_Daftare_Hesab.cm3 & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' order by case when salmali=" & id_salmali & " then 0 else 1 end, salmali desc ", ClsFunction.DataType.String))
 
                     Else
                         Form_Daftare_Hesab.TextBox5.Text = ""
