@@ -155,6 +155,28 @@ Public Class JobTests
         Assert.True(CBool(Query("select sabt_m from sanad1 where salmali=@y and code_s=501 and code_dy='0'", args:={"@y", Year}).Rows(0)(0)), String.Join(" / ", seen))
     End Sub
 
+    ' A voucher whose posted flag is empty (NULL) is listed among the unposted ones, and posting
+    ' it posts it.
+    <Fact>
+    Public Sub VoucherWithAnEmptyPostedFlagIsPosted()
+        Exec("delete from samat where code_dy='0'")
+        Exec("insert into samat (kotrol_sh_chek,kotrol_sh_fish,code_a,code_sh,code_b,code_da,code_dy) values (0,0,'0','0','0','0','0')")
+        SeedVoucher(507, 1500)
+        Exec("update sanad1 set sabt_m=null where salmali=@y and code_s=507 and code_dy='0'", args:={"@y", Year})
+        Assert.Equal(1, Query("select code_s from sanad1 where salmali=@y and code_s=507 and code_dy='0' and sabt_m is null", args:={"@y", Year}).Rows.Count)
+        Dim f As New Form_sabt_asnad_koli
+        Showing(f)
+        Ctl(Of Control)(f, "TextBox1").Text = "507"
+        Ctl(Of Control)(f, "TextBox2").Text = "507"
+        Invoke(f, "data_show")
+        Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
+        Assert.Equal(1, grid.Rows.Count)
+        grid.Rows(0).Cells(2).Value = True
+        Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+        f.Close()
+        Assert.True(Query("select sabt_m from sanad1 where salmali=@y and code_s=507 and code_dy='0' and sabt_m=1", args:={"@y", Year}).Rows.Count = 1, String.Join(" / ", seen))
+    End Sub
+
     <Fact>
     Public Sub PostedVoucherIsUnposted()
         SeedVoucher(502, 2000, posted:=True)
