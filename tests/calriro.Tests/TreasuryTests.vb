@@ -367,6 +367,32 @@ Public Class TreasuryTests
         End Try
     End Sub
 
+    ' An opening cheque at the cashbox (اول دوره اسناد دریافتنی نزد صندوق) takes the account picked
+    ' with F1 in its income column, and the row is saved with it as its income split.
+    <Fact>
+    Public Sub OpeningChequeAtTheCashboxTakesTheAccountPickedForItsIncome()
+        set_narmafzar.system_daryaft = True
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft2 where salmali=@y and code_dy='0'; delete from daryaft_daramad where salmali=@y and code_dy='0'; delete from nagde_vagozari_bank where salmali=@y and code_dy='0'", args:={"@y", y})
+                Account(y, "بانک ملی", 1, 11, 2, 1)
+                Dim seen = ClickThrough(w.Item("اولدورهاسناددریافتنینزدصندوقToolStripMenuItem"),
+                    Sub(f)
+                        Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
+                        g.CurrentCell = g.Rows(0).Cells(8)
+                        Key(g, Keys.F1)
+                    End Sub,
+                    Sub(p) Picking(p, "111002001"))
+                Dim split = Query("select code_g_daramad, code_k_daramad, code_m_daramad, code_t_daramad from daryaft_daramad where salmali=@y and code_dy='0'", args:={"@y", y})
+                Assert.True(split.Rows.Count = 1, String.Join(" / ", seen))
+                Assert.Equal({"1", "11", "2", "1"}, split.Rows(0).ItemArray.Select(Function(v) v.ToString().Trim()).ToArray())
+            End Using
+        Finally
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
+
     ' Returning (عودت) a cheque at the cashbox to its payer: with "عودت سند" (r1) ticked, the cheque
     ' ticked in the returnable cheques is returned and Save reverses its cashbox pair.
     <Fact>
