@@ -32,21 +32,20 @@ Partial Public Class Form_sabt_sanad_d
             da.SelectCommand.Parameters.AddWithValue("@date_s", Trim(Form_Kh_Nagd.t2.Text))
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(dt, "sanad2")
-            ' The @date_s parameter added above stays on the reused SelectCommand, so this query
-            ' is bound to the same date. Clearing Parameters between the two Fill calls would
-            ' break it.
-            da.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where date_s=@date_s and  salmali='" & id_salmali.ToString & "'"
+            ' The voucher read is the one selected in DataGridView2.
+            da.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where code_s=@code_s and  salmali='" & id_salmali.ToString & "'"
+            da.SelectCommand.Parameters.AddWithValue("@code_s", DataGridView2.CurrentRow.Cells(0).Value)
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(dt, "sanad1")
-            ' When no sanad1 row exists for this date and salmali, the mismatch message is shown.
+            ' When that voucher is missing or its date differs from the form's, the mismatch
+            ' message is shown.
             ' Under Option Compare Text the comparison of the trimmed values is
             ' case-insensitive.
             If dt.Tables("sanad1").Rows.Count = 0 OrElse Trim(dt.Tables("sanad1").Rows(0).Item(0)) <> (Trim(Form_Kh_Nagd.t2.Text)) Then
                 Pmsgbox.ShowMessage(1, "تاریخ  فرم با تاریخ سند برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
             End If
-            ' If several sanad1 rows share the date, the first row returned supplies the voucher
-            ' code. The query has no ORDER BY, so which row comes first is not fixed.
+            ' The chosen voucher supplies the voucher code, even when several share the date.
             i = Val(dt.Tables("sanad1").Rows(0).Item(1).ToString)
             ' MAX over no rows gives NULL. Its ToString is "" and Val("") is 0, so j becomes 1. If
             ' the largest r is 7, j becomes 8. This continues the line numbering of the existing
