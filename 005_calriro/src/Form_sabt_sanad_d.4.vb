@@ -22,13 +22,14 @@ Partial Public Class Form_sabt_sanad_d
 
         Dim code_s As Integer = 0
         Dim r As Integer = 0
-        ' The append path takes the first sanad1 row for this date and year. It needs at least one
-        ' such row, or Rows(0) throws.
+        ' The append path takes the voucher selected in DataGridView2. It must exist, or Rows(0)
+        ' throws.
         If Not sabt_new Then
             da_invoice.SelectCommand.CommandText = "SELECT max(r) FROM  sanad  where date_s=@date_s and  salmali=@salmali"
             da_invoice.SelectCommand.CommandType = CommandType.Text
             da_invoice.Fill(ds_invoice, "sanad2")
-            da_invoice.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where date_s=@date_s and  salmali=@salmali"
+            da_invoice.SelectCommand.CommandText = "SELECT date_s,code_s FROM  sanad1  where code_s=@code_s and  salmali=@salmali"
+            da_invoice.SelectCommand.Parameters.AddWithValue("@code_s", DataGridView2.CurrentRow.Cells(0).Value)
             da_invoice.SelectCommand.CommandType = CommandType.Text
             da_invoice.Fill(ds_invoice, "sanad1")
 
