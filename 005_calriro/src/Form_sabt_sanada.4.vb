@@ -310,9 +310,9 @@ Partial Public Class Form_sabt_sanada
                     rst4.Parameters.AddWithValue("@sharh_articl", shrfish)
                     rst4.Parameters.AddWithValue("@mab_bad", 0)
                     rst4.Parameters.AddWithValue("@mab_bas", Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(3).Value.ToString))
-                    ' Here the test reads column 11 and the appended detail
+                    ' As with the first line, the test reads column 12 and the appended detail
                     ' comes from column 12.
-                    If Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(11).Value.ToString) > 0 Then
+                    If Val(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(12).Value.ToString) > 0 Then
                         rst4.Parameters.AddWithValue("@code_h_m", "916002" + Trim(Form_Kh_AsnadDarjaryanVosol1.DataGridView1.GetRow(i).Cells(12).Value.ToString))
                     Else
                         rst4.Parameters.AddWithValue("@code_h_m", "916002")
