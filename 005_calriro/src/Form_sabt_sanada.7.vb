@@ -262,7 +262,7 @@ Partial Public Class Form_sabt_sanada
             dt_masaref3 = objDbfunctions.FunQry("select name_m from moein_hasab  where code_g=6 and code_k=6 and code_m=25 and  salmali='" & id_salmali & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
             If dt_masaref3.Rows.Count < 1 Then
                 objDbfunctions.FunQry("insert into moein_hasab(salmali,code_g,code_k,code_m,name_m,maheat_h,g_fahal,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,code_boje)" & _
-                                      "values('" & id_salmali & "' ,6,6,25,N'تعهدات قطعی سنواتی',N'بدون ماهيت',N'0',N'606025','','0','0','0','0','0','')", ClsFunction.DataType.DataTable)
+                                      "values('" & id_salmali & "' ,6,6,25,N'تعهدات قطعی سنواتی',N'بدون ماهيت',N'0',N'606025','','" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "','')", ClsFunction.DataType.DataTable)
             End If
             Try
                 Dim cid2 As SqlCommand
