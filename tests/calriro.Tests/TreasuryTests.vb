@@ -1300,4 +1300,52 @@ Public Class TreasuryTests
             set_narmafzar.system_daryaft = False
         End Try
     End Sub
+
+    ' Collected cheques (ToolStripMenuItem6, Form_Kh_AsnadVosola) booked in one sum (samat
+    ' SabtTDAsnadV = 1), the grid's first cheque left unticked: Save's new voucher still gets the
+    ' collection's credit to 701001001 for the total of the cheques ticked.
+    <Fact>
+    Public Sub CollectionInOneSumWithTheFirstChequeUntickedIsCredited()
+        set_narmafzar.system_daryaft = True
+        Dim before As DataTable = Nothing
+        Try
+            Using w = AccountingWindow.Open()
+                Dim y As Integer = set_data.id_salmali
+                Exec("delete from daryaft1kh where salmali=@y and Noe in (1,2)", args:={"@y", y})
+                Dim tick = Sub(row As DataGridViewRow)
+                               Dim g = row.DataGridView
+                               g.CurrentCell = row.Cells(0)
+                               g.BeginEdit(False)
+                               CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                               g.NotifyCurrentCellDirty(True)
+                               g.EndEdit()
+                               Raise(g, "OnKeyUp", New KeyEventArgs(Keys.Space))
+                           End Sub
+                Dim seen = ReceivedCheque(w, y, ThisShamsiYear & "/01/01", {1})
+                before = Query("select SabtTDAsnadV from samat where code_dy='0'")
+                Exec("update samat set SabtTDAsnadV=1 where code_dy='0'")
+                seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem5"),
+                    Sub(f)
+                        Press(f, "ButtonX1")
+                        Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).ToList().ForEach(tick)
+                    End Sub))
+                Dim total As String = ""
+                seen.AddRange(ClickThrough(w.Item("ToolStripMenuItem6"),
+                    Sub(f)
+                        Press(f, "ButtonX1")
+                        Dim rows = Ctl(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).ToList()
+                        rows.Skip(1).ToList().ForEach(tick)
+                        total = Replace(Ctl(Of Control)(f, "t1").Text, ",", "")
+                        Press(f, "SaveToolStripButton")
+                    End Sub,
+                    Sub(v) Press(v, "NewToolStripButton")))
+                Dim code_s = Query("select code_s from sanad2 where salmali=@y and noe_atf=N'وصول' and code_dy='0' group by code_s", args:={"@y", y})
+                Assert.True(code_s.Rows.Count = 1 AndAlso Val(total) > 0, String.Join(" / ", seen))
+                Assert.Contains("7-1-1:0:" & total, VoucherLines(y, CInt(code_s.Rows(0)(0)), "وصول"))
+            End Using
+        Finally
+            If before IsNot Nothing AndAlso before.Rows.Count > 0 Then Exec("update samat set SabtTDAsnadV=@v where code_dy='0'", args:={"@v", before.Rows(0)(0)})
+            set_narmafzar.system_daryaft = False
+        End Try
+    End Sub
 End Class
