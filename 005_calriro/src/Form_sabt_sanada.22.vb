@@ -321,6 +321,7 @@ Partial Public Class Form_sabt_sanada
 
 
                 Catch ex As Exception
+                    Throw
                 End Try
                 RSanad += 1
             Next
