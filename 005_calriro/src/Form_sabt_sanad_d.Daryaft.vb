@@ -323,11 +323,12 @@ Partial Public Class Form_sabt_sanad_d
                 ocm0.Parameters.AddWithValue("@noe_atf", "دریافت")
 
 
-                ' Any error from this insert is discarded and num_r still advances. The function
-                ' therefore goes on, and can return True, without this credit line.
+                ' Any error from this insert is passed on to the caller, so the function does not
+                ' return True without this credit line.
                 Try
                     ocm0.ExecuteNonQuery()
                 Catch ex As Exception
+                    Throw
 
 
                 End Try
@@ -389,10 +390,11 @@ Partial Public Class Form_sabt_sanad_d
                         ocm0.Parameters.AddWithValue("@noe_atf", "دریافت")
 
 
-                        ' As above, a failed insert is discarded and its r number is skipped.
+                        ' As above, a failed insert is passed on to the caller.
                         Try
                             ocm0.ExecuteNonQuery()
                         Catch ex As Exception
+                            Throw
 
 
                         End Try
@@ -507,11 +509,12 @@ Partial Public Class Form_sabt_sanad_d
                 ocm2.Parameters.AddWithValue("@sh_atf", Val(Form_Kh_Daryaft2.t1.Text))
                 ocm2.Parameters.AddWithValue("@noe_atf", "دریافت")
 
-                ' As above, a failed credit insert is discarded while its debit stays, and its r
-                ' number is skipped.
+                ' As above, a failed credit insert is passed on to the caller while its debit
+                ' stays.
                 Try
                     ocm2.ExecuteNonQuery()
                 Catch ex As Exception
+                    Throw
 
                 End Try
 
