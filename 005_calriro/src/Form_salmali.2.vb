@@ -651,7 +651,7 @@ Partial Public Class Form_salmali
                             Next
                         End If
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 ' This copy is wrapped separately, so a failure here still lets the cost-centre
                 ' links be copied.
@@ -972,14 +972,18 @@ Partial Public Class Form_salmali
                         cmd52.Parameters.AddWithValue("@sabt_b", 0)
                         cmd52.Parameters.AddWithValue("@sabt_m", 0)
                         cmd52.Parameters.AddWithValue("@code_t2", Val(dtabt.Rows(A1WU).Item("code_t2").ToString))
-                        cmd52.ExecuteNonQuery()
+                        Try
+                            cmd52.ExecuteNonQuery()
+                        Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        End Try
                     Next
                 End If
 
 
-                ' This block sits inside the budget Try, after the budget loop. If a budget line
-                ' fails to insert, control passes to the outer Catch and no proposed revenue
-                ' figures are copied.
+                ' This block sits inside the budget Try, after the budget loop. A budget line that
+                ' fails to insert is reported and skipped, and the proposed revenue figures are
+                ' still copied.
                 Try
                     dtabt = objDbfunctions.FunQry("SELECT *  from budje_pishnahadi_daramad where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'" _
                     + " and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "' ", ClsFunction.DataType.DataTable)
