@@ -100,4 +100,25 @@ Public Class OpeningVoucherTests
             End Try
         End Using
     End Sub
+    ' F4 in the opening voucher saves as "ثبت" does: in a year whose permanent accounts are closed
+    ' (its closing voucher, noe 2) it is refused with the same message, and no voucher is written.
+    <Fact>
+    Public Sub OpeningVoucherIsNotSavedWithF4InAClosedYear()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'بستن حسابهای دائمی',1,0,1,2,'0','0','0','0','0')", args:={"@y", y, "@d", ThisShamsiYear & "/12/29"})
+            Try
+                Dim seen = ClickThrough(w.Item("سندافتتاحیهToolStripMenuItem"),
+                    Sub(f)
+                        TypeIn(f, "TextBoxX1", set_data.date_roze)
+                        Raise(Ctl(Of DataGridView)(f, "DataGridView1"), "OnKeyUp", New KeyEventArgs(Keys.F4))
+                    End Sub)
+                Assert.True(seen.Contains("حسابهای دائمی بسته شده است"), String.Join(" / ", seen))
+                Assert.Equal(1, Query("select code_s from sanad1 where salmali=@y and code_dy='0'", args:={"@y", y}).Rows.Count)
+            Finally
+                Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            End Try
+        End Using
+    End Sub
 End Class
