@@ -64,22 +64,21 @@ Partial Public Class Form_sanad_ha1a
                         If name_shercat = "شرکت نمونه" Then
                             ' The server name is the part of DataSource before the first
                             ' backslash. If it differs from this machine, the backup goes to a
-                            ' share on that server. A DataSource with no backslash makes Substring
-                            ' throw, and the surrounding Catch then skips the backup while the
-                            ' import still continues.
-                            If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
+                            ' share on that server. With no backslash the whole DataSource is the
+                            ' server's name.
+                            If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
                                 ' Text box values have their quotes doubled because they land
                                 ' inside the quoted Disk path of the T-SQL statement. The Mid
                                 ' calls assume a yyyy/mm/dd layout: year at position 1, month at 6
                                 ' and day at 9. Backquotes separate the time parts because a colon
                                 ' cannot appear in a file name.
-                                Backupdatabase = "Backup Database " & DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\InsertSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                                Backupdatabase = "Backup Database " & DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_dataMali\Sys\InsertSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                             Else
                                 Backupdatabase = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\InsertSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(Form_Main_mali_a1.date_r, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                             End If
                         Else
-                            If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
-                                Backupdatabase = "Backup Database " & DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\DarjSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                            If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
+                                Backupdatabase = "Backup Database " & DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_data\Sys\DarjSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                             Else
                                 Backupdatabase = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\InsertSanadBakup_" & code & "_" & code_dy & "_" & id_salmali & "_" & Me.TextBox1.Text.Trim.Replace("'", "''") & "_" & Me.TextBox2.Text.Trim.Replace("'", "''") & "_" & DatabaseName & "_" & Mid(Form_Main_mali_a1.date_r, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                             End If

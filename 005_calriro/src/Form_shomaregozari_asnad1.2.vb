@@ -78,17 +78,17 @@ Partial Public Class Form_shomaregozari_asnad1
                     ' This company name selects the backup_dataMali folder. All other companies
                     ' use backup_data.
                     If set_data.name_shercat = "شرکت نمونه" Then
-                        ' The host is taken as the part of DataSource before the first backslash,
-                        ' so this expects the host\instance form. When the host differs from this
+                        ' The host is taken as the part of DataSource before the first backslash
+                        ' (all of it when there is none). When the host differs from this
                         ' machine's name, the file is written to a share on that host. Otherwise
                         ' it goes under set_data.buffer.
-                        If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
+                        If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
                             ' The file name is built from code, code_dy, the fiscal year, the
                             ' start, the shift and the database name. It then adds characters 1-4,
                             ' 6-7 and 9-10 of date_roze, and the hour, minute and second from
                             ' Form_Main_mali_a1 joined by backquotes. Quotes typed into the text
                             ' boxes are doubled so they cannot close the path literal.
-                            AddDataBase = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                            AddDataBase = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
 
 
                         Else
@@ -97,8 +97,8 @@ Partial Public Class Form_shomaregozari_asnad1
                         End If
 
                     Else
-                        If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
-                            AddDataBase = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                        If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
+                            AddDataBase = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
 
                         Else
                             AddDataBase = "Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
@@ -121,15 +121,15 @@ Partial Public Class Form_shomaregozari_asnad1
             ' Renumbering goes ahead whether or not any backup file was written.
             Try
                 If set_data.name_shercat = "شرکت نمونه" Then
-                    If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
-                        Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
+                    If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
+                        Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
                     Else
                         Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
 
                     End If
                 Else
-                    If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
-                        Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
+                    If ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
+                        Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
                     Else
                         Call objDbfunctions.FunQry("Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim().Replace("'", "''") & "_" & TextBox2.Text.Trim().Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" + Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
 

@@ -77,9 +77,8 @@ Partial Public Class Form_shomaregozari_asnad1
                         ' is compared with this machine's name. On another machine the path must
                         ' be a UNC share on the server, because BACKUP writes to the server's
                         ' disk. On the same machine, set_data.buffer is used as the local folder.
-                        ' A DataSource without a backslash makes Substring throw; the Catch below
-                        ' absorbs it, so no backup is made.
-                        If Not Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) = My.Computer.Name Then
+                        ' With no backslash the whole DataSource is the server's name.
+                        If Not ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) = My.Computer.Name Then
 
                             ' The file name carries the company code, code_dy, fiscal year, both
                             ' text boxes, database name, date and time, so runs started in
@@ -87,16 +86,16 @@ Partial Public Class Form_shomaregozari_asnad1
                             ' boxes are doubled because the path sits inside a T-SQL string
                             ' literal. The Mid calls expect date_roze as yyyy/mm/dd and take
                             ' characters 1-4, 6-7 and 9-10.
-                            sh = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                            sh = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
 
                         Else
                             sh = "Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
 
                         End If
                     Else
-                        If Not Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) = My.Computer.Name Then
+                        If Not ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) = My.Computer.Name Then
 
-                            sh = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                            sh = "Backup Database " & set_data.DatabaseName & " to Disk='\\" & ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
 
                         Else
                             sh = "Backup Database " & set_data.DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\ShomaregozariBakup_" & set_data.code & "_" & set_data.code_dy & "_" & set_data.id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" & set_data.DatabaseName & "_" & Mid(set_data.date_roze, 1, 4) & "_" & Mid(set_data.date_roze, 6, 2) & "_" & Mid(set_data.date_roze, 9, 2) & "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"

@@ -149,20 +149,20 @@ Public Class Form_shomaregozari_asnadSoratRiz
                     If name_shercat = "شهرداری lanronor" Then
                         ' The server name is the DataSource text before the backslash. If it
                         ' differs from this machine, the backup goes to a UNC share on that
-                        ' server; otherwise it goes under buffer. A DataSource with no backslash
-                        ' makes Substring throw, and the Catch then skips the backup.
-                        If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
+                        ' server; otherwise it goes under buffer. With no backslash the whole
+                        ' DataSource is the server's name.
+                        If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
                             ' The file name carries code, code_dy, the year id, both box values,
                             ' the database name, date_roze characters 1–4, 6–7 and 9–10, and the
                             ' time separated by backticks. date_roze must therefore keep its
                             ' fields at those positions.
-                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         Else
                             path_backup = "Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         End If
                     Else
-                        If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                        If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
+                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         Else
                             path_backup = "Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         End If
@@ -175,15 +175,15 @@ Public Class Form_shomaregozari_asnadSoratRiz
             ' This backup runs whether or not the samat flag is set. Its errors are also ignored.
             Try
                 If name_shercat = "شهرداری lanronor" Then
-                    If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                        objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
+                    If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
+                        objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
                     Else
                         objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
 
                     End If
                 Else
-                    If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                        objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
+                    If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
+                        objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
                     Else
                         objDbfunctions.FunQry("Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'", ClsFunction.DataType.DataTable)
 
@@ -316,14 +316,14 @@ Public Class Form_shomaregozari_asnadSoratRiz
 
 
                     If name_shercat = "شهرداری lanronor" Then
-                        If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                        If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
+                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         Else
                             path_backup = "Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_dataMali\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         End If
                     Else
-                        If Not con.DataSource.Substring(0, con.DataSource.IndexOf("\")) = My.Computer.Name Then
-                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
+                        If Not ClsFunction.ServerHost(con.DataSource) = My.Computer.Name Then
+                            path_backup = "Backup Database " + DatabaseName + " to Disk='\\" & ClsFunction.ServerHost(con.DataSource) & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         Else
                             path_backup = "Backup Database " + DatabaseName + " to Disk='" & buffer & "\backup_data\Sys\ShomaregozariBakup_" + code + "_" + code_dy + "_" & id_salmali & "_" & TextBox1.Text.Trim.Replace("'", "''") & "_" & TextBox2.Text.Trim.Replace("'", "''") & "_" + DatabaseName + "_" + Mid(date_roze, 1, 4) + "_" + Mid(date_roze, 6, 2) + "_" + Mid(date_roze, 9, 2) + "-" & Form_Main_mali_a1.info.Hour & "`" & Form_Main_mali_a1.m & "`" & Form_Main_mali_a1.s & ".bak'"
                         End If

@@ -63,21 +63,19 @@ Partial Public Class A_Frm_sal_mali
                 ' One company name stores backups under backup_dataMali; every other company uses
                 ' backup_data.
                 If name_shercat = "شهرداری صوفیان" Then
-                    ' If DataSource has no backslash, IndexOf returns -1 and Substring throws; the
-                    ' Catch below then reports a failed backup and the delete still continues.
-                    If con.DataSource.Substring(0, con.DataSource.IndexOf("\")) <> My.Computer.Name Then
+                    If calriro.ClsFunction.ServerHost(con.DataSource) <> My.Computer.Name Then
 
                         ' SQL Server writes the backup file on its own host, so a remote server
                         ' gets a UNC path to a share on that server rather than a local path.
-                        bkup = "Backup Database " & DatabaseName & " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
+                        bkup = "Backup Database " & DatabaseName & " to Disk='\\" & calriro.ClsFunction.ServerHost(con.DataSource) & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     Else
 
                         bkup = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_dataMali\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     End If
                 Else
-                    If con.DataSource.Substring(0, con.DataSource.IndexOf("\")) <> My.Computer.Name Then
+                    If calriro.ClsFunction.ServerHost(con.DataSource) <> My.Computer.Name Then
 
-                        bkup = "Backup Database " & DatabaseName & " to Disk='\\" & con.DataSource.Substring(0, con.DataSource.IndexOf("\")) & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
+                        bkup = "Backup Database " & DatabaseName & " to Disk='\\" & calriro.ClsFunction.ServerHost(con.DataSource) & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
                     Else
 
                         bkup = "Backup Database " & DatabaseName & " to Disk='" & set_data.buffer & "\backup_data\Sys\DeleteSalMaliP_" & TextBoxX1.Text.Replace("'", "''") & "_" & code_dy & "_" & DatabaseName & "_" & Mid(date_roze, 1, 4) & "_" & Mid(date_roze, 6, 2) & "_" & Mid(date_roze, 9, 2) & "-" & Frm_Main_payroll.info.Hour & "`" & Frm_Main_payroll.m & "`" & Frm_Main_payroll.s & ".bak'"
