@@ -27,7 +27,7 @@ Partial Public Class ClsFunction
         Return t.Rows(0)(0)
     End Function
 
-    Private Shared Function ParamCommand(ByVal sql As String, ByVal values() As Object) As SqlCommand
+    Friend Shared Function ParamCommand(ByVal sql As String, ByVal values() As Object) As SqlCommand
         Dim cmd As New SqlCommand(sql, setcon())
         cmd.CommandTimeout = 0
         For i As Integer = 0 To values.Length - 2 Step 2

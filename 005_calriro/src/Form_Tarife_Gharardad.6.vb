@@ -244,9 +244,9 @@ Partial Public Class Form_Tarife_Gharardad
                     cmd.Parameters.AddWithValue("@sanad", Trim(TextboxX101.Text))
                     cmd.Parameters.AddWithValue("@date_sanad", Trim(TextboxX102.Text))
                     ' Commas are stripped before CDec; an empty box gives Nothing, which CDec
-                    ' reads as 0. The boxes map to columns out
-                    ' of their numeric order (104 pishpardakht, 105 tadil, 107 hosneanjam, 113
-                    ' alalhesab), and the update below must keep the same mapping.
+                    ' reads as 0. The boxes map to columns out of their numeric order (104
+                    ' pishpardakht, 105 tadil, 107 hosneanjam, 113 alalhesab), and the update
+                    ' below must keep the same mapping.
                     cmd.Parameters.AddWithValue("@mab_sorat", CDec(Replace(TextboxX103.Text, ",", "")))
                     cmd.Parameters.AddWithValue("@tadil", CDec(Replace(TextboxX105.Text, ",", "")))
                     cmd.Parameters.AddWithValue("@zararzeyan", CDec(Replace(TextboxX106.Text, ",", "")))

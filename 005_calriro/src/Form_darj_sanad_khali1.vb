@@ -75,11 +75,8 @@ Public Class Form_darj_sanad_khali1
         batch &= vbLf & "update daramadIRSabt set code_s=code_s+@count where code_s>@code_s and salmali=@salmali and code_dy=@code_dy"
         batch &= vbLf & "if object_id('p_As_Pardakht_HogogMazya_sarbarg') is not null update p_As_Pardakht_HogogMazya_sarbarg set sh_sanad=sh_sanad+@count where sh_sanad>@code_s and salmali=@salmali and " & UnitWhere
         ' One transaction, so a statement that fails leaves no table shifted.
-        Dim cmd As New SqlClient.SqlCommand(batch, ClsFunction.setcon(), ClsFunction.setcon().BeginTransaction())
-        cmd.CommandTimeout = 0
-        For Each p In {({"@count", count}), ({"@code_s", CInt(Val(TextBox1.Text))}), ({"@salmali", CInt(Val(set_data.id_salmali))}), ({"@code_a", set_data.code_a}), ({"@code_sh", set_data.code_sh}), ({"@code_b", set_data.code_b}), ({"@code_da", set_data.code_da}), ({"@code_dy", set_data.code_dy})}
-            cmd.Parameters.AddWithValue(CStr(p(0)), If(p(1), ""))
-        Next
+        Dim cmd As SqlClient.SqlCommand = ParamCommand(batch, {"@count", count, "@code_s", CInt(Val(TextBox1.Text))})
+        cmd.Transaction = cmd.Connection.BeginTransaction()
         Try
             cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()

@@ -130,17 +130,7 @@ Partial Public Class Form_sabt_sanad_d
         ' inserted above is removed from sanad1 first.
         If dt_sodoor_ghabz.Rows.Count < 1 Then
             If sabt_new = True Then
-                Dim cmddel As New SqlClient.SqlCommand
-                cmddel.Connection = ClsFunction.setcon
-                cmddel.CommandText = "delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-                cmddel.Parameters.AddWithValue("@code_s", code_s)
-                cmddel.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString())
-                cmddel.Parameters.AddWithValue("@code_a", set_data.code_a)
-                cmddel.Parameters.AddWithValue("@code_sh", set_data.code_sh)
-                cmddel.Parameters.AddWithValue("@code_b", set_data.code_b)
-                cmddel.Parameters.AddWithValue("@code_da", set_data.code_da)
-                cmddel.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-                cmddel.ExecuteNonQuery()
+                ClsFunction.ParamExec("delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", "@code_s", code_s)
             End If
             Call Close()
             Exit Function

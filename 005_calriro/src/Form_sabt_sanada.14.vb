@@ -709,9 +709,10 @@ Partial Public Class Form_sabt_sanada
                             ' When daryaft2 has no scoped row with noe below 2, the accounts come
                             ' from pish_farz entries r '3' and '4', ordered by r. Rows(0) (r 3)
                             ' fills the credit side and Rows(1) (r 4) fills the debit side;
-                            ' without both entries nothing is posted for this pair. code_t and code_t2 are forced to '0', while
-                            ' gv/zv are still read from daryaft2 by id alone. If no daryaft2 row
-                            ' has this id at all, nothing is posted for this pair.
+                            ' without both entries nothing is posted for this pair. code_t and
+                            ' code_t2 are forced to '0', while gv/zv are still read from daryaft2
+                            ' by id alone. If no daryaft2 row has this id at all, nothing is
+                            ' posted for this pair.
                             If tbIDHASAB.Rows.Count < 1 Then
                                 Dim tbhasbare As New DataTable
                                 tbhasbare = QueryTable("select code_g,code_k,code_m,code_t,code_t2 from  pish_farz   where  (r='3' or r='4') and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy order by r   ")

@@ -143,13 +143,8 @@ Partial Public Class Form_sabt_sanada
         If dt_moadel.Rows.Count < 1 Or dt_kasr.Rows.Count < 1 Or dt_h3.Rows.Count < 1 Or dt_h4.Rows.Count < 1 Then
             If sabt_new = True Then
                 Dim cmd_del As New SqlCommand("delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", ClsFunction.setcon)
+                SetSanadFilter(cmd_del)
                 cmd_del.Parameters.AddWithValue("@code_s", cod_s)
-                cmd_del.Parameters.AddWithValue("@salmali", set_data.id_salmali.ToString)
-                cmd_del.Parameters.AddWithValue("@code_a", set_data.code_a)
-                cmd_del.Parameters.AddWithValue("@code_sh", set_data.code_sh)
-                cmd_del.Parameters.AddWithValue("@code_b", set_data.code_b)
-                cmd_del.Parameters.AddWithValue("@code_da", set_data.code_da)
-                cmd_del.Parameters.AddWithValue("@code_dy", set_data.code_dy)
                 cmd_del.ExecuteNonQuery()
             End If
             Me.Close()

@@ -171,13 +171,8 @@ Partial Public Class Form_sabt_sanada
                 Dim xcDel As SqlCommand = New SqlCommand
                 xcDel.Connection = ClsFunction.setcon()
                 xcDel.CommandText = "delete from sanad1 where code_s=@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
+                SetSanadFilter(xcDel)
                 xcDel.Parameters.AddWithValue("@code_s", codesanad)
-                xcDel.Parameters.AddWithValue("@salmali", id_salmali.ToString)
-                xcDel.Parameters.AddWithValue("@code_a", Convert.ToString(code_a))
-                xcDel.Parameters.AddWithValue("@code_sh", Convert.ToString(code_sh))
-                xcDel.Parameters.AddWithValue("@code_b", Convert.ToString(code_b))
-                xcDel.Parameters.AddWithValue("@code_da", Convert.ToString(code_da))
-                xcDel.Parameters.AddWithValue("@code_dy", Convert.ToString(code_dy))
                 xcDel.ExecuteNonQuery()
             End If
             Me.Close() : Exit Function

@@ -7,8 +7,8 @@ Partial Public Class Form_sabt_sanada
     ''' Saves the selected rows of the statement in Form_sorataglam2 as voucher lines. It either
     ''' creates a new voucher (sabt_new) or appends to the voucher chosen in DataGridView2. Returns
     ''' True only when every step reaches the end; the date rejections and any exception reaching
-    ''' the outer handler (which shows its message) return False. Each statement runs on its own with no shared transaction,
-    ''' so rows written before a failure stay in the database.
+    ''' the outer handler (which shows its message) return False. Each statement runs on its own
+    ''' with no shared transaction, so rows written before a failure stay in the database.
     ''' </summary>
     Public Function sabt_Form_Sorataglam() As Boolean
         Dim h, h_hy, h_sathy As DataTable

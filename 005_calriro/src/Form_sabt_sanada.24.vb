@@ -312,15 +312,10 @@ Partial Public Class Form_sabt_sanada
                 Catch ex As Exception
                     Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Dim cmd_del As New SqlCommand("delete from sanad2 where code_s=@code_s and sh_atf=@sh_atf and noe_atf=@noe_atf and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", setcon())
+                    SetSanadFilter(cmd_del)
                     cmd_del.Parameters.AddWithValue("@code_s", Sanad)
                     cmd_del.Parameters.AddWithValue("@sh_atf", Val((Form_Kh_moro_Daramad1.GridEX1.GetRow(nn).Cells(0).Value).ToString))
                     cmd_del.Parameters.AddWithValue("@noe_atf", Trim((Form_Kh_moro_Daramad1.GridEX1.GetRow(nn).Cells(6).Value).ToString))
-                    cmd_del.Parameters.AddWithValue("@salmali", id_salmali)
-                    cmd_del.Parameters.AddWithValue("@code_a", code_a)
-                    cmd_del.Parameters.AddWithValue("@code_sh", code_sh)
-                    cmd_del.Parameters.AddWithValue("@code_b", code_b)
-                    cmd_del.Parameters.AddWithValue("@code_da", code_da)
-                    cmd_del.Parameters.AddWithValue("@code_dy", code_dy)
                     cmd_del.ExecuteNonQuery()
                     Exit Function
                 End Try
@@ -589,15 +584,10 @@ SabtExcel:
                 Catch ex As Exception
                     Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Dim cmd_del As New SqlCommand("delete from sanad2 where code_s=@code_s and sh_atf=@sh_atf and noe_atf=@noe_atf and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", setcon())
+                    SetSanadFilter(cmd_del)
                     cmd_del.Parameters.AddWithValue("@code_s", Sanad)
                     cmd_del.Parameters.AddWithValue("@sh_atf", 0)
                     cmd_del.Parameters.AddWithValue("@noe_atf", "درآمداکسل")
-                    cmd_del.Parameters.AddWithValue("@salmali", id_salmali)
-                    cmd_del.Parameters.AddWithValue("@code_a", code_a)
-                    cmd_del.Parameters.AddWithValue("@code_sh", code_sh)
-                    cmd_del.Parameters.AddWithValue("@code_b", code_b)
-                    cmd_del.Parameters.AddWithValue("@code_da", code_da)
-                    cmd_del.Parameters.AddWithValue("@code_dy", code_dy)
                     cmd_del.ExecuteNonQuery()
                     Exit Function
                 End Try

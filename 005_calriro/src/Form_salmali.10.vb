@@ -62,9 +62,8 @@ Partial Public Class Form_salmali
 
             End If
 
-            Dim tbl As New DataTable
-            Dim b As New OleDbDataAdapter("Select * From [goroh_hasab$]    ", connectionString)
-            b.Fill(tbl)
+            ' The goroh_hasab sheet, as read for the check before the deletes.
+            Dim tbl As DataTable = tblGoroh
             If tbl.Rows.Count > 0 Then
                 For u As Integer = 0 To tbl.Rows.Count - 1
                     Dim cmd_insert_office As New SqlClient.SqlCommand

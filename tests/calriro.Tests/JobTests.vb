@@ -168,11 +168,11 @@ Public Class JobTests
         Showing(f)
         Ctl(Of Control)(f, "TextBox1").Text = "507"
         Ctl(Of Control)(f, "TextBox2").Text = "507"
-        Invoke(f, "data_show")
+        Press(f, "ButtonX1")
         Dim grid = Ctl(Of DataGridView)(f, "DataGridView1")
         Assert.Equal(1, grid.Rows.Count)
         grid.Rows(0).Cells(2).Value = True
-        Dim seen = AnsweringYes(Sub() Invoke(f, "sabt"))
+        Dim seen = AnsweringYes(Sub() Press(f, "Button2"))
         f.Close()
         Assert.True(Query("select sabt_m from sanad1 where salmali=@y and code_s=507 and code_dy='0' and sabt_m=1", args:={"@y", Year}).Rows.Count = 1, String.Join(" / ", seen))
     End Sub
