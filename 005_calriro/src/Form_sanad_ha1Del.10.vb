@@ -16,8 +16,8 @@ Partial Public Class Form_sanad_ha1Del
     ''' sabt1.
     ''' </summary>
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' The outer Try wraps the whole handler. Any exception ends it silently, and the later
-        ' saves, the log row and sabt1 do not run.
+        ' The outer Try wraps the whole handler. Any exception ends it with an error message, and
+        ' the later saves, the log row and sabt1 do not run.
         Try
             Try
 
@@ -182,7 +182,7 @@ Partial Public Class Form_sanad_ha1Del
                         If dt_mande_g.Rows.Count > 0 Then
                             ' An aggregate over no matching rows returns NULL, which reads as
                             ' empty text. CDec then throws, and the outer Catch ends the handler
-                            ' with no message, skipping the later saves and the log entry.
+                            ' with an error message, skipping the later saves and the log entry.
                             If CDec(dt_mande_g.Rows(0)(0).ToString) < 0 Then
                                 Pmsgbox.ShowMessage(1, "حساب مورد نظر در سطح کل مغایر با ماهیت حساب می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                 ' This is the rejection path shared by every level. It clears the
@@ -372,13 +372,13 @@ Partial Public Class Form_sanad_ha1Del
 
             End If
 
-            ' This code_t2 check sits outside the column 4/5 block, so its nature test runs after
-            ' an edit in any column. Its ceiling tests still need column 4 or 5.
+            ' This code_t2 check sits outside the column 4/5 block, but its nature and ceiling
+            ' tests run only after an edit in column 4 or 5.
             dt_ghalat_m = objDbfunctions.FunQry(" select maheat_h,Sagf from tafsili_hasab2 where salmali=" _
                         & set_data.id_salmali & " and code_g=" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & " and code_k=" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & " and code_m=" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_t=" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_t2=" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "'" & _
                     " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
 
-            If dt_ghalat_m.Rows.Count > 0 Then
+            If dt_ghalat_m.Rows.Count > 0 And (DataGridView1.CurrentCell.ColumnIndex = 4 Or DataGridView1.CurrentCell.ColumnIndex = 5) Then
                 If Trim(dt_ghalat_m.Rows(0)(0).ToString) = "بدهکار طی دوره" Then
                     dt_mande_g = objDbfunctions.FunQry(" select sum (mab_bad)- sum (mab_bas) from Sanad2Del where salmali=" _
                             & set_data.id_salmali & " and code_g=" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & " and code_k=" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & " and code_m=" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & "and code_t=" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_t2=" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "'" & _
@@ -475,7 +475,7 @@ Partial Public Class Form_sanad_ha1Del
                                               " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_s=" & Val(TextBox1.Text) & "", ClsFunction.DataType.DataTable)
                         DataGridView1.CurrentRow.Cells(12).Value = True
                         Form_moshakhasat_chek1a.ShowDialog()
-                        DataGridView1.CurrentCell = DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells(DataGridView1.CurrentCell.ColumnIndex + 1)
+                        Me.BeginInvoke(New Action(Of Integer, Integer)(AddressOf MoveToCell), DataGridView1.CurrentCell.RowIndex, DataGridView1.CurrentCell.ColumnIndex + 1)
 
 
                     End If
@@ -572,7 +572,7 @@ Partial Public Class Form_sanad_ha1Del
                         dt_boje = objDbfunctions.FunQry("select  sabt_mosavab,sabt_motamem from budje_date where sabt_mosavab='1' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "'" & _
                                " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and salmali=" & Val(set_data.id_salmali) & "", ClsFunction.DataType.DataTable)
 
-                        Dim jam_vaz As Integer = 0
+                        Dim jam_vaz As Long = 0
                         If dt_boje.Rows.Count < 1 Then
                             If Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = CodeGDaramad Then
                                 ' Each limit is multiplied by TagsimArgam inside the SQL.
@@ -592,6 +592,7 @@ Partial Public Class Form_sanad_ha1Del
                                  " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             End If
 
+                            If dt_idshart.Rows.Count > 0 Then jam_vaz = CLng(Val(dt_idshart.Rows(0)(0).ToString))
                         Else
 
                             If dt_boje.Rows(0)(1) = True Then
@@ -609,10 +610,10 @@ Partial Public Class Form_sanad_ha1Del
                                     dt_idshart = objDbfunctions.FunQry(" select sum(mt_etabar_pishnahadi)*" & TagsimArgam.ToString & " from budje_pishnahadi_hazineomrani_manabetamin where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) & " and code_k=" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString) & " and code_m=" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) & " and code_t=" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) & " and code_t2=" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "'" & _
                                  " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                                 End If
-                                ' A NULL limit reads as 0. CInt rounds a fractional limit to even
-                                ' and throws past the Integer range. That throw ends budget
+                                ' A NULL limit reads as 0. CLng rounds a fractional limit to even
+                                ' and throws past the Long range. That throw ends budget
                                 ' control through the inner Catch, but the edit still carries on.
-                                If dt_idshart.Rows.Count > 0 Then jam_vaz = CInt(Val(dt_idshart.Rows(0)(0).ToString))
+                                If dt_idshart.Rows.Count > 0 Then jam_vaz = CLng(Val(dt_idshart.Rows(0)(0).ToString))
 
 
                             Else
@@ -631,7 +632,7 @@ Partial Public Class Form_sanad_ha1Del
                                  " and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
 
                                 End If
-                                If dt_idshart.Rows.Count > 0 Then jam_vaz = CInt(Val(dt_idshart.Rows(0)(0).ToString))
+                                If dt_idshart.Rows.Count > 0 Then jam_vaz = CLng(Val(dt_idshart.Rows(0)(0).ToString))
 
 
                             End If
@@ -714,7 +715,14 @@ Partial Public Class Form_sanad_ha1Del
             ' sabt1 runs last, after the log row has been written.
             sabt1()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        End Try
+    End Sub
 
+    Private Sub MoveToCell(ByVal rowIndex As Integer, ByVal colIndex As Integer)
+        Try
+            DataGridView1.CurrentCell = DataGridView1.Rows(rowIndex).Cells(colIndex)
+        Catch ex As Exception
         End Try
     End Sub
 
