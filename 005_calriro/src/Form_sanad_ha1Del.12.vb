@@ -13,8 +13,8 @@ Partial Public Class Form_sanad_ha1Del
     ''' </summary>
     Sub enter_moshkhat()
 
-        ' The empty handler below means a failure part-way leaves whatever lines were already
-        ' added to ListBox1 and TextBoxX1.
+        ' If a failure occurs part-way, the handler below empties ListBox1 and TextBoxX1 so
+        ' no partial or earlier lines remain.
         Try
 
             ' These are reset first so values from the previously selected row never carry over.
@@ -74,14 +74,14 @@ Partial Public Class Form_sanad_ha1Del
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(13).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "'  and code_m1>0  and code_m2=0  ", ClsFunction.DataType.DataTable)
 
                 If dtab3.Rows.Count > 0 Then   '121020
-                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح2 :" & Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
+                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح2 :" & Trim(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
                     NameHesab = Trim(dtab3.Rows(0)("name_m").ToString())
                 End If
 
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(13).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "'  and code_m2='" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString()) & "'  and code_m2>0  and code_m3=0  ", ClsFunction.DataType.DataTable)
 
                 If dtab3.Rows.Count > 0 Then  '121020
-                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح3 :" & Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
+                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح3 :" & Trim(DataGridView1.CurrentRow.Cells(20).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
                     NameHesab = Trim(dtab3.Rows(0)("name_m").ToString())
                 End If
 
@@ -89,7 +89,7 @@ Partial Public Class Form_sanad_ha1Del
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(13).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(19).Value.ToString()) & "'  and code_m2='" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString()) & "'  and code_m3='" & Val(DataGridView1.CurrentRow.Cells(21).Value.ToString()) & "'   and code_m3>0 ", ClsFunction.DataType.DataTable)
 
                 If dtab3.Rows.Count > 0 Then '121020
-                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح4 :" & Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
+                    Me.TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح4 :" & Trim(DataGridView1.CurrentRow.Cells(21).Value.ToString()) & "-" & Trim(dtab3.Rows(0)(1).ToString())
                     NameHesab = Trim(dtab3.Rows(0)("name_m").ToString())
                 End If
 
@@ -219,7 +219,8 @@ Partial Public Class Form_sanad_ha1Del
             End If
 
         Catch ex As Exception
-
+            ListBox1.Items.Clear()
+            Me.TextBoxX1.Clear()
         End Try
 
         Dim dtab5 As New DataTable
@@ -445,13 +446,13 @@ Partial Public Class Form_sanad_ha1Del
 
 
         Catch ex As Exception
+            Me.TextBoxX4.Clear()
         End Try
 
         Try
-            ' And does not short-circuit, so Value.ToString() runs in every column. A current cell
-            ' whose Value is Nothing throws here, and the handler writes 0 to TextBoxX3 even when
-            ' the column is not 2.
-            If DataGridView1.CurrentCell.ColumnIndex = 2 And Val(DataGridView1.CurrentCell.Value.ToString()) > 0 Then
+            ' AndAlso short-circuits, so Value.ToString() runs only in column 2. A column-2 cell
+            ' whose Value is Nothing throws here, and the handler writes 0 to TextBoxX3.
+            If DataGridView1.CurrentCell.ColumnIndex = 2 AndAlso Val(DataGridView1.CurrentCell.Value.ToString()) > 0 Then
                 ' Unlike the column-1 balance, this reads the sanad table rather than the Del
                 ' tables. It also narrows by the line's group and subgroup (cells 13 and 14), and
                 ' sums client-side in the loop below.
