@@ -156,7 +156,8 @@ Partial Public Class Form_sanad_ha1Del
                 Try
                     cm.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             Next
             cm1 = New SqlCommand
@@ -193,7 +194,9 @@ Partial Public Class Form_sanad_ha1Del
             Try
                 cm1.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                db_show()
+                Exit Sub
             End Try
 
             db_show()
