@@ -95,9 +95,12 @@ Partial Public Class Form_sanad_ha1Del
                     End If
                     cm1.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    db_show()
+                    Exit Sub
                 End Try
 
-                objDbfunctions.FunQry("insert into Sanad2Delmarkazhazine  select salmali, '" & Val(TextBox1.Text) & "' as  code_s, '" & maxr + i + 1 & "' as  r, code_a, code_sh, code_b, code_da, code_dy, code_goroh, code_zirgoroh, mab,  code_m1, code_m2,  code_m3 from Sanad2Delmarkazhazine  where  code_s='" & copy_code_s & "' and salmali='" & copy_salmali & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and r='" & Val(dt.Rows(i)("r").ToString) & "'    ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("insert into Sanad2Delmarkazhazine  select salmali, '" & Val(TextBox1.Text) & "' as  code_s, '" & maxr + i + 1 & "' as  r, code_a, code_sh, code_b, '" & code_da & "' as code_da, '" & code_dy & "' as code_dy, code_goroh, code_zirgoroh, mab,  code_m1, code_m2,  code_m3 from Sanad2Delmarkazhazine  where  code_s='" & copy_code_s & "' and salmali='" & copy_salmali & "'and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & copy_codeda & "' and code_dy='" & copy_codedy & "'   and r='" & Val(dt.Rows(i)("r").ToString) & "'    ", ClsFunction.DataType.DataTable)
 
             Next
 
@@ -134,7 +137,7 @@ Partial Public Class Form_sanad_ha1Del
         'This function declare on FARSI
         '========================================================================================
         '-----------------------------------------------------------------------------------------------------
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         '-----------------------------------------------------------------------------------------------------
 
         Dim TenPowNum(4) As Double     ' FIVE Position
