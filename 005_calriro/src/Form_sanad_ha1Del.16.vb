@@ -66,7 +66,8 @@ Partial Public Class Form_sanad_ha1Del
             Try
                 dad.Fill(SD.Tables("chap_sanad"))
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
 
@@ -766,7 +767,7 @@ Partial Public Class Form_sanad_ha1Del
             End If
         End If
 
-        objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali, code_a, code_sh, code_b, code_da, code_dy)values( " & Val(set_data.code) & " , '" & Replace(Trim(set_data.name_karbar), "'", "''") & "' , '" & "سند" & "' , " & Val(TextBox1.Text) & " , '" & Replace(Trim(TextBox2.Text), "'", "''") & "' , '" & "چاپ" & "' , '" & Replace(date_roze, "'", "''") & "' , '" & Replace(Trim(Form_Main_mali_a1.ToolStripTextBox2.Text), "'", "''") & "','',' " & id_salmali & ", '" & Replace(code_a, "'", "''") & "', '" & Replace(code_sh, "'", "''") & "', '" & Replace(code_b, "'", "''") & "', '" & Replace(code_da, "'", "''") & "', '" & Replace(code_dy, "'", "''") & "'  ) ")
+        objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali, code_a, code_sh, code_b, code_da, code_dy)values( " & Val(set_data.code) & " , '" & Replace(Trim(set_data.name_karbar), "'", "''") & "' , '" & "سند" & "' , " & Val(TextBox1.Text) & " , '" & Replace(Trim(TextBox2.Text), "'", "''") & "' , '" & "چاپ" & "' , '" & Replace(date_roze, "'", "''") & "' , '" & Replace(Trim(Form_Main_mali_a1.ToolStripTextBox2.Text), "'", "''") & "','', " & id_salmali & ", '" & Replace(code_a, "'", "''") & "', '" & Replace(code_sh, "'", "''") & "', '" & Replace(code_b, "'", "''") & "', '" & Replace(code_da, "'", "''") & "', '" & Replace(code_dy, "'", "''") & "'  ) ")
     End Sub
 
 
