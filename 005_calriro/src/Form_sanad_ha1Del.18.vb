@@ -109,6 +109,7 @@ Partial Public Class Form_sanad_ha1Del
                         ' row, the Rows.Count test keeps every later pass from matching again.
                         If ((dttmp.Rows.Count < 1) And DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString > 0D And TestShartBankR(i_g)) And DataGridView1.Rows.Item(i_g).Cells(12).Value = True Then
                             dttmp = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows.Item(i_g).Cells(17).Value.ToString) & " and code_s=" & Val(Me.TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
+                            If dttmp.Rows.Count < 1 Then Continue For
                             ' Val yields 0 when the cheque cell is blank or non-numeric.
                             NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                             nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)
@@ -125,6 +126,7 @@ Partial Public Class Form_sanad_ha1Del
                     ElseIf i = 1 Then
                         If (DataGridView1.Rows.Item(i_g).Cells(18).Value = True And (dttmp.Rows.Count < 1) And DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString > 0D) And TestShartBankR(i_g) And DataGridView1.Rows.Item(i_g).Cells(12).Value = True Then
                             dttmp = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows.Item(i_g).Cells(17).Value.ToString) & " and code_s=" & Val(Me.TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
+                            If dttmp.Rows.Count < 1 Then Continue For
                             NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                             nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)
                             DarvaghTmp = Trim(dttmp.Rows(0).Item(0).ToString)
@@ -151,10 +153,10 @@ Partial Public Class Form_sanad_ha1Del
                         If dttmp.Rows.Count < 1 And DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString > 0D And (TestShartBankR(i_g) Or TestShartTankhah(i_g) Or TestShartPhishPardakht(i_g)) Then
                             dttmp = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows.Item(i_g).Cells(17).Value.ToString) & " and code_s=" & Val(Me.TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                             ' Adds a placeholder row when no cheque details exist, so the Rows(0)
-                            ' reads below still work and the payee prints blank. The phone of 0 is
-                            ' not blank, so the address gets a phone suffix.
+                            ' reads below still work and the payee prints blank. The phone is left
+                            ' empty, so the address gets no phone suffix.
                             If dttmp.Rows.Count < 1 Then
-                                dttmp.Rows.Add("", 0, "")
+                                dttmp.Rows.Add("", DBNull.Value, "")
                             End If
                             NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                             nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)
@@ -172,7 +174,7 @@ Partial Public Class Form_sanad_ha1Del
                         If DataGridView1.Rows.Item(i_g).Cells(18).Value = True And (dttmp.Rows.Count < 1) And DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString > 0D And (TestShartBankR(i_g) Or TestShartTankhah(i_g) Or TestShartPhishPardakht(i_g)) Then
                             dttmp = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows.Item(i_g).Cells(17).Value.ToString) & " and code_s=" & Val(Me.TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                             If dttmp.Rows.Count < 1 Then
-                                dttmp.Rows.Add("", 0, "")
+                                dttmp.Rows.Add("", DBNull.Value, "")
                             End If
                             NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                             nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)
@@ -202,9 +204,9 @@ Partial Public Class Form_sanad_ha1Del
 
                     For i_g = 0 To Me.DataGridView1.Rows.Count - 1
                         If i = 0 Then
-                            ' When TestTankhah is true, a line is taken even with a zero amount,
-                            ' so nums can stay 0 and nothing is printed.
-                            If TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
+                            ' Only a line with a positive amount is taken, so a zero-amount
+                            ' petty-cash line does not end the search.
+                            If (TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0) And Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
 
                                 dttmp = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows.Item(i_g).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows.Item(i_g).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows.Item(i_g).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows.Item(i_g).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows.Item(i_g).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows.Item(i_g).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows.Item(i_g).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                                 NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
@@ -217,7 +219,7 @@ Partial Public Class Form_sanad_ha1Del
                                 Exit For
                             End If
                         ElseIf i = 1 Then
-                            If DataGridView1.Rows.Item(i_g).Cells(18).Value = True And (TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0) Then
+                            If DataGridView1.Rows.Item(i_g).Cells(18).Value = True And (TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0) And Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
                                 dttmp = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows.Item(i_g).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows.Item(i_g).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows.Item(i_g).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows.Item(i_g).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows.Item(i_g).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows.Item(i_g).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows.Item(i_g).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                                 NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                                 nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)
@@ -267,6 +269,7 @@ Partial Public Class Form_sanad_ha1Del
                 End If
 
                 ' Only format 0 is built here for NoeMali 3. Codes 1 to 6 already returned above.
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
                 If NoeMali = 3 Then
 
                     If Val(dtFormatSanadhazine.Rows(0).Item(0).ToString) = 0 Then
@@ -453,10 +456,9 @@ Partial Public Class Form_sanad_ha1Del
                             r_p.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
                             r_p.SetParameterValue("adres", Adrestmp)
                             ' Attached-document notes, in order of r. Up to four notes fill p1 to
-                            ' p4 one each. With five to eight notes, p1 carries all of them joined
-                            ' by " - ", while p2 to p4 still repeat notes 2 to 4. For example, six
-                            ' notes give p1 = "a - b - c - d - e - f" and p2 = "b". Notes beyond
-                            ' the eighth are ignored.
+                            ' p4 one each. With five or more notes, p1 carries all of them joined
+                            ' by " - ", and p2 to p4 are left blank. For example, six
+                            ' notes give p1 = "a - b - c - d - e - f" and p2 = "".
                             Dim dtp As New DataTable
                             Dim nTmp As Integer = 0
                             dtp = objDbfunctions.FunQry(" select  Sharh  from sanadmadarekpayvast where code_s =" & Val(Me.TextBox1.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "' order by r ", DataType.DataTable)
@@ -481,6 +483,10 @@ Partial Public Class Form_sanad_ha1Del
                                 If dtp.Rows.Count >= 7 Then p1 = dtp.Rows(0).Item(0).ToString.Trim & " - " & dtp.Rows(1).Item(0).ToString.Trim & " - " & dtp.Rows(2).Item(0).ToString.Trim & " - " & dtp.Rows(3).Item(0).ToString.Trim & " - " & dtp.Rows(4).Item(0).ToString.Trim & " - " & dtp.Rows(5).Item(0).ToString.Trim & " - " & dtp.Rows(6).Item(0).ToString.Trim
                                 If dtp.Rows.Count >= 8 Then p1 = dtp.Rows(0).Item(0).ToString.Trim & " - " & dtp.Rows(1).Item(0).ToString.Trim & " - " & dtp.Rows(2).Item(0).ToString.Trim & " - " & dtp.Rows(3).Item(0).ToString.Trim & " - " & dtp.Rows(4).Item(0).ToString.Trim & " - " & dtp.Rows(5).Item(0).ToString.Trim & " - " & dtp.Rows(6).Item(0).ToString.Trim & " - " & dtp.Rows(7).Item(0).ToString.Trim
 
+                                For nTmp = 8 To dtp.Rows.Count - 1
+                                    p1 = p1 & " - " & dtp.Rows(nTmp).Item(0).ToString.Trim
+                                Next
+                                If dtp.Rows.Count >= 5 Then p2 = "" : p3 = "" : p4 = ""
                                 r_p.SetParameterValue("p1", p1)
                                 r_p.SetParameterValue("p2", p2)
                                 r_p.SetParameterValue("p3", p3)
@@ -519,8 +525,8 @@ Partial Public Class Form_sanad_ha1Del
                 End If
 
                 ' The preview opens modally and is reached only when no direct print has already
-                ' returned.
-                Form_gozaresh.ShowDialog()
+                ' returned. It opens only when one of the layouts above was built.
+                If Form_gozaresh.CrystalReportViewer1.ReportSource IsNot Nothing Then Form_gozaresh.ShowDialog()
             End If
 
         Catch ex As Exception
