@@ -301,6 +301,9 @@ Partial Public Class Form_sanad_ha1Del
                             If K = 3 Then
                                 shh3 = Trim(dt5HK.Rows(0).Item(0).ToString())
                             End If
+                            If K = 4 Then
+                                shh2 = Trim(dt5HK.Rows(0).Item(0).ToString())
+                            End If
                         End If
                         dt4HK = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString()) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If dt4HK.Rows.Count < 1 Then
@@ -515,13 +518,13 @@ Partial Public Class Form_sanad_ha1Del
                         d6 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString())
                         shhd6 = dth.Rows(0).Item(0).ToString().Trim()
                     ElseIf d10 = 0 Then
-                        d10 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString())
+                        d10 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString())
                         shhd10 = dth.Rows(0).Item(0).ToString().Trim()
                     ElseIf d11 = 0 Then
-                        d11 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString())
+                        d11 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString())
                         shhd11 = dth.Rows(0).Item(0).ToString().Trim()
                     ElseIf d12 = 0 Then
-                        d12 = CDec(DataGridView1.Rows(i).Cells(4).Value.ToString())
+                        d12 = CDec(DataGridView1.Rows(i).Cells(5).Value.ToString())
                         shhd12 = dth.Rows(0).Item(0).ToString().Trim()
                     End If
                 End If
