@@ -358,13 +358,9 @@ Partial Public Class Form_sanad_ha1Del
                 Rptsanad_Hazine.SetParameterValue("h6", s6)
                 Rptsanad_Hazine.SetParameterValue("adres", Adres)
 
-                ' Both the Arabic comma "،" and "," are removed first. Val stops at the first
-                ' character that is not numeric, so "1,200" would otherwise give 1 instead of
-                ' 1200.
-                Rptsanad_Hazine.SetParameterValue("m1", Val(TextBox5.Text.Replace("،", "").Replace(",", "")))
-                Rptsanad_Hazine.SetParameterValue("m2", Val(TextBox4.Text.Replace("،", "").Replace(",", "")))
-                ' Only m3 to m6 come from the slots filled above. m1 and m2 are read from TextBox5
-                ' and TextBox4.
+                ' m1 to m6 come from the slots filled above, each paired with its own name.
+                Rptsanad_Hazine.SetParameterValue("m1", h1)
+                Rptsanad_Hazine.SetParameterValue("m2", h2)
                 Rptsanad_Hazine.SetParameterValue("m3", h3)
                 Rptsanad_Hazine.SetParameterValue("m4", h4)
                 Rptsanad_Hazine.SetParameterValue("m5", h5)
@@ -496,8 +492,8 @@ Partial Public Class Form_sanad_ha1Del
                 Rptsanad_HazineTankhah.SetParameterValue("h5", s5)
                 Rptsanad_HazineTankhah.SetParameterValue("h6", s6)
 
-                Rptsanad_HazineTankhah.SetParameterValue("m1", Val(TextBox5.Text.Replace("،", "").Replace(",", "")))
-                Rptsanad_HazineTankhah.SetParameterValue("m2", Val(TextBox4.Text.Replace("،", "").Replace(",", "")))
+                Rptsanad_HazineTankhah.SetParameterValue("m1", h1)
+                Rptsanad_HazineTankhah.SetParameterValue("m2", h2)
                 Rptsanad_HazineTankhah.SetParameterValue("m3", h3)
                 Rptsanad_HazineTankhah.SetParameterValue("m4", h4)
                 Rptsanad_HazineTankhah.SetParameterValue("m5", h5)
