@@ -55,6 +55,9 @@ Partial Public Class Form_sanad_ha1Del
 
                         End If
                         dt_VaghForAdres = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
+                        If dt_VaghForAdres.Rows.Count < 1 Then
+                            dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
+                        End If
                         ShomareChek = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         ' sum_bed is added to at most once per call. Every search loop exits on
                         ' its first match, the second pass needs dt_VaghForAdres to still be
@@ -82,6 +85,9 @@ Partial Public Class Form_sanad_ha1Del
 
                         End If
                         dt_VaghForAdres = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
+                        If dt_VaghForAdres.Rows.Count < 1 Then
+                            dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
+                        End If
                         ShomareChek = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
                         If Trim(dt_VaghForAdres.Rows(0)(1).ToString) = "" Then
@@ -113,7 +119,7 @@ Partial Public Class Form_sanad_ha1Del
                     ' still succeed. Name and address then come out empty, and IMADRS still
                     ' becomes True.
                     If dt_VaghForAdres.Rows.Count < 1 Then
-                        dt_VaghForAdres.Rows.Add("", 0, "")
+                        dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                     End If
                     ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
                     sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
@@ -135,7 +141,7 @@ Partial Public Class Form_sanad_ha1Del
                     End If
                     dt_VaghForAdres = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(index).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
                     If dt_VaghForAdres.Rows.Count < 1 Then
-                        dt_VaghForAdres.Rows.Add("", 0, "")
+                        dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                     End If
                     ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
                     sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
@@ -266,8 +272,8 @@ Partial Public Class Form_sanad_ha1Del
                 Dim rr_hazineh As New Sanade_hazinehDeh3
                 Try
 
-                    ' Open failures are ignored here. Each Fill below is wrapped the same way, so
-                    ' the report still runs with whatever tables did load.
+                    ' Open failures are ignored here. The header Fill below is wrapped the same way,
+                    ' while a failure to load the voucher rows ends the method with a message.
                     If Fensaro.set_data.con.State = ConnectionState.Closed Then
                         Fensaro.set_data.con.Open()
                     End If
@@ -325,7 +331,10 @@ Partial Public Class Form_sanad_ha1Del
                 Try
                     com.Fill(dsgozaresh.Tables("sanad_kol"))
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    rr_hazineh.Close()
+                    rr_hazineh.Dispose()
+                    Exit Sub
                 End Try
 
                 rr_hazineh.SetDataSource(dsgozaresh)
@@ -449,6 +458,9 @@ Partial Public Class Form_sanad_ha1Del
                     ' The preview is shown modally, so the method returns only after it is closed.
                     Form_gozaresh.ShowDialog()
                 End If
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rr_hazineh.Close()
+                rr_hazineh.Dispose()
 
 
             End If
