@@ -100,20 +100,20 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         ' Payee name, telephone and address are looked up by the row's r value
-                        ' (column 17) and the voucher number. This pass adds no placeholder row,
-                        ' so Rows(0) below needs a matching record in moshakashat_chek_k or the
-                        ' read throws.
+                        ' (column 17) and the voucher number. When no moshakashat_chek_k record
+                        ' exists, a placeholder row keeps the Rows(0) reads below working.
                         dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(ii).Cells(17).Value.ToString) &
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt_darvagh.Rows.Count < 1 Then
+                            dt_darvagh.Rows.Add("", 0, "")
+                        End If
 
                         ' x counts matched rows, and each count owns one slot: 1 fills the
                         ' unsuffixed variables, 2 the "2" ones, 3 the "3" ones.
                         If x = 1 Then
-                            ' Val turns the cheque number cell into a number and the String
-                            ' assignment turns it back to text. For example, "00123" becomes
-                            ' "123", and an empty cell becomes "0", which is blanked before
-                            ' printing.
-                            mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            ' The cheque number cell is kept as text. For example, "00123" stays
+                            ' "00123", and an empty cell becomes "", which prints as blank.
+                            mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             ' Val reads only up to the first character it cannot parse, so the
                             ' amount cell must hold a plain number: "1,500" would give 1.
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
@@ -130,7 +130,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         If x = 2 Then
-                            sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres2 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -141,7 +141,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 3 Then
-                            Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres3 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -193,9 +193,12 @@ Partial Public Class Form_sanad_ha1Del
 
                         dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(ii).Cells(17).Value.ToString) &
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt_darvagh.Rows.Count < 1 Then
+                            dt_darvagh.Rows.Add("", 0, "")
+                        End If
 
                         If x = 1 Then
-                            mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -207,7 +210,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         If x = 2 Then
-                            sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres2 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -218,7 +221,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 3 Then
-                            Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres3 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -285,7 +288,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 1 Then
-                            mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -297,7 +300,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         If x = 2 Then
-                            sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres2 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -309,7 +312,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 3 Then
-                            Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres3 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -364,7 +367,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 1 Then
-                            mabtanbl = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            mabtanbl = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -377,7 +380,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         If x = 2 Then
-                            sharh = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            sharh = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag2 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres2 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -389,7 +392,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
                         If x = 3 Then
-                            Sharh3 = Val(DataGridView1.Rows(ii).Cells(6).Value.ToString)
+                            Sharh3 = Trim(DataGridView1.Rows(ii).Cells(6).Value.ToString)
                             mbalag3 = CDec(Val(DataGridView1.Rows(ii).Cells(5).Value.ToString))
                             If Trim(dt_darvagh.Rows(0).Item(1).ToString) = "" Then
                                 adres3 = Trim(dt_darvagh.Rows(0).Item(2).ToString)
@@ -787,11 +790,11 @@ Partial Public Class Form_sanad_ha1Del
             End If
 
 
-            ' The certificate uses the first slot's amount in words and cheque number. The name
-            ' comes from dt_darvagh, which holds the result of the last lookup in the loops above,
-            ' so it belongs to the last matched row.
+            ' The certificate uses the first slot's amount in words, cheque number and payee name.
+            ' In the petty-cash case the name comes from dt_darvagh, which holds the result of the
+            ' last lookup in the loops above.
             If chek = True Then
-                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt_darvagh.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(sbm) & " بموجب چک شماره " & mabtanbl & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(nameh) & " گواهی مینمایم مبلغ بحروف " & Trim(sbm) & " بموجب چک شماره " & mabtanbl & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
 
             Else
                 tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt_darvagh.Rows(0).Item(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(sbm) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
@@ -815,8 +818,7 @@ Partial Public Class Form_sanad_ha1Del
                 crp.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
 
 
-                ' A "0" here comes from Val on an empty or non-numeric cheque cell, so it is
-                ' printed as blank.
+                ' A cheque number of "0" is printed as blank.
                 If mabtanbl = "0" Then
                     mabtanbl = ""
                 End If
