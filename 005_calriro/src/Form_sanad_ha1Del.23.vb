@@ -277,11 +277,11 @@ Partial Public Class Form_sanad_ha1Del
                         DtSerch = objDbfunctions.FunQry("SELECT  vagh name_m ,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(C).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & _
                                 " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
-                        ' When the payee table has no row, a placeholder of empty name, phone 0
+                        ' When the payee table has no row, a placeholder of empty name, empty phone
                         ' and empty address is added. This keeps the Rows(0) reads below from
                         ' throwing and keeps the later row-count gate satisfied.
                         If DtSerch.Rows.Count < 1 Then
-                            DtSerch.Rows.Add(New Object() {"", 0, ""})
+                            DtSerch.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         ' Slot filling here is identical to the first pass, so a later match in
                         ' this pass replaces an earlier one in the same slot.
@@ -356,7 +356,7 @@ Partial Public Class Form_sanad_ha1Del
 
                         ' Same placeholder row as above, for when the payee lookup is empty.
                         If DtSerch.Rows.Count < 1 Then
-                            DtSerch.Rows.Add(New Object() {"", 0, ""})
+                            DtSerch.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If t2 = 1 Then
 
@@ -640,9 +640,8 @@ Partial Public Class Form_sanad_ha1Del
             End If
 
             If FlagSanadH Then
-                ' The name comes from the most recent payee lookup, while the amount in words and
-                ' the cheque number come from slot 1.
-                VagheZekr = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(DtSerch.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(Adresjm1) & " بموجب چک شماره " & NumberChek1a & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                ' The name, the amount in words and the cheque number all come from slot 1.
+                VagheZekr = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(Nametarafhesab1) & " گواهی مینمایم مبلغ بحروف " & Trim(Adresjm1) & " بموجب چک شماره " & NumberChek1a & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
 
             Else
                 VagheZekr = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(DtSerch.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(Adresjm1) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
