@@ -32,7 +32,9 @@ Partial Public Class Form_sanad_ha1Del
                 Try
                     sqlda.Fill(reportDocument.Tables("sanad_kol"))
 
-                Catch
+                Catch exFill As Exception
+                    Pmsgbox.ShowMessage(1, exFill.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
 
 
                 End Try
@@ -117,7 +119,7 @@ Partial Public Class Form_sanad_ha1Del
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
                     If j = 0 Then
                         Dim dd1 As New DataTable
-                        dd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='7'  and code_g='" & Trim(DataGridView1.Rows(i).Cells(7).Value.ToString) & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(8).Value.ToString) & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(9).Value.ToString) & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(10).Value.ToString) & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        dd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='7'  and code_g='" & Replace(Trim(DataGridView1.Rows(i).Cells(7).Value.ToString), "'", "''") & "'and code_k='" & Replace(Trim(DataGridView1.Rows(i).Cells(8).Value.ToString), "'", "''") & "'and code_m='" & Replace(Trim(DataGridView1.Rows(i).Cells(9).Value.ToString), "'", "''") & "'and code_t='" & Replace(Trim(DataGridView1.Rows(i).Cells(10).Value.ToString), "'", "''") & "' and code_t2='" & Replace(Trim(DataGridView1.Rows(i).Cells(15).Value.ToString), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         If dd1.Rows.Count > 0 Then
                             t1 = "خرید اقلام بالا از محل " & dd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                         End If
@@ -216,7 +218,7 @@ Partial Public Class Form_sanad_ha1Del
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
                     If j = 0 Then
                         Dim dd1 As New DataTable
-                        dd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='7'  and code_g='" & Trim(DataGridView1.Rows(i).Cells(7).Value.ToString) & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(8).Value.ToString) & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(9).Value.ToString) & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(10).Value.ToString) & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        dd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='7'  and code_g='" & Replace(Trim(DataGridView1.Rows(i).Cells(7).Value.ToString), "'", "''") & "'and code_k='" & Replace(Trim(DataGridView1.Rows(i).Cells(8).Value.ToString), "'", "''") & "'and code_m='" & Replace(Trim(DataGridView1.Rows(i).Cells(9).Value.ToString), "'", "''") & "'and code_t='" & Replace(Trim(DataGridView1.Rows(i).Cells(10).Value.ToString), "'", "''") & "' and code_t2='" & Replace(Trim(DataGridView1.Rows(i).Cells(15).Value.ToString), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         If dd1.Rows.Count > 0 Then
                             t1 = "خرید اقلام بالا از محل " & dd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                         End If
