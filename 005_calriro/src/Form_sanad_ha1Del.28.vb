@@ -144,7 +144,9 @@ Partial Public Class Form_sanad_ha1Del
 
             Try
                 cm2.Fill(ds.Tables("dehyari"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         Else
             Dim cm2 As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
