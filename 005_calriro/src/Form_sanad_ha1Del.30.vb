@@ -34,7 +34,7 @@ Partial Public Class Form_sanad_ha1Del
             End Try
 
             ' An order is only produced for a row whose cell 5 amount is above zero.
-            If CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0 Then
+            If Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value).Trim <> "" AndAlso CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0 Then
                 ' Confirms the line exists in Sanad2Del for this fiscal year and unit codes,
                 ' matching row number r from cell 17 and voucher number code_s from TextBox1.
                 ' Doubled single quotes keep the text codes valid as SQL literals.
@@ -57,7 +57,7 @@ Partial Public Class Form_sanad_ha1Del
                     ElseIf Fensaro.set_data.name_shercatAsli = "شهرداری داریان" Then
                         Call printSanade_DastorPayRenriro()
                         Exit Sub
-                    ElseIf InStr(Fensaro.set_data.name_shercat, "خامنه", CompareMethod.Text) > 1 And set_narmafzar.NoeMali = 5 Then
+                    ElseIf InStr(Fensaro.set_data.name_shercat, "خامنه", CompareMethod.Text) > 0 And set_narmafzar.NoeMali = 5 Then
                         Call printSanade_DastorPayKhamneshora()
                         Exit Sub
                     ElseIf Fensaro.set_data.name_shercatAsli = "بخشداری تبریز" Or Fensaro.set_data.name_shercatAsli = "بخشداری تبریز رضوی" Then
