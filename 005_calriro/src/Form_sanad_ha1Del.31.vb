@@ -44,8 +44,8 @@ Partial Public Class Form_sanad_ha1Del
                     chek = False
                 End Try
 
-                ' A null in column 5 throws here. The outer empty catch then ends the handler with
-                ' no message.
+                ' A null in column 5 throws here. The outer catch then ends the handler and shows
+                ' the error message.
                 If (CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0) Then
                     Dim dtshar As New DataTable
                     ' Quotes in the text codes are doubled so they stay inside the SQL literals.
@@ -108,6 +108,7 @@ Partial Public Class Form_sanad_ha1Del
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
