@@ -99,6 +99,10 @@ Partial Public Class Form_sanad_ha1Del
                 comand3.ExecuteNonQuery()
 
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                    MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Function
 
 
             End Try
@@ -138,6 +142,10 @@ Partial Public Class Form_sanad_ha1Del
                 comand.ExecuteNonQuery()
 
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                    MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Function
 
 
             End Try
@@ -334,6 +342,10 @@ Partial Public Class Form_sanad_ha1Del
             comand3.ExecuteNonQuery()
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", _
+                MessageBoxButtons.OK, MessageBoxIcon.Error, _
+                MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
 
 
         End Try
