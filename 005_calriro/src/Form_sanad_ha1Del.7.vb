@@ -33,7 +33,7 @@ Partial Public Class Form_sanad_ha1Del
             ' A checked CheckBox2 means the voucher is registered, so copying is refused.
             If Not CheckBox2.Checked Then
                 ' A non-empty cell 11 marks a line that cannot be copied.
-                If Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString) <> "" Then
+                If Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(11).Value)) <> "" Then
                     Pmsgbox.ShowMessage(1, " سطر مورد نظر قابل کپی نمی باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End If
