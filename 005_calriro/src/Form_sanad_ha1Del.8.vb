@@ -63,9 +63,9 @@ Partial Public Class Form_sanad_ha1Del
                             ' Finds group-8 rows whose debit differs from the sum of their
                             ' cost-centre amounts, or whose credit differs from the negated sum.
                             ' Example: a debit of 500 split 200 + 300 passes, while 200 alone
-                            ' lists the row. A row with no cost-centre entries gets a NULL sum,
-                            ' NOT IN evaluates to unknown, and the row is not listed.
-                            Strv = " SELECT         r  FROM            Sanad2Del as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select sum( mab) from   Sanad2Delmarkazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select sum( - mab) from   Sanad2Delmarkazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
+                            ' lists the row. A row with no cost-centre entries gets a sum of 0,
+                            ' so a row with an amount is listed.
+                            Strv = " SELECT         r  FROM            Sanad2Del as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select isnull(sum( mab),0) from   Sanad2Delmarkazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select isnull(sum( - mab),0) from   Sanad2Delmarkazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
 
                             Dim drv As DataTable
                             drv = New DataTable()
@@ -134,12 +134,12 @@ Partial Public Class Form_sanad_ha1Del
                     dt = New DataTable()
                     ' Finds rows that carry an amount but no code_mh, whose account (code_g, k, m,
                     ' t, t2) is flagged ertabat='1' for the same year and keys. This query reads
-                    ' the sanad table, not Sanad2Del.
-                    dt = objDbfunctions.FunQry("SELECT     code_h  FROM         sanad where  (code_s= '" & Val(TextBox1.Text) & "' ) and (mab_bad>0 or  mab_bas>0)  and ( code_mh='0' or code_mh is null)and code_g in (select code_g from ertabat_zirgroh_vabaste where ertabat='1' and code_g=sanad.code_g  and code_k=sanad.code_k and code_m=sanad.code_m and code_t=sanad.code_t and code_t2=sanad.code_t2 and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_s,r", DataType.DataTable)
+                    ' Sanad2Del.
+                    dt = objDbfunctions.FunQry("SELECT     code_h  FROM         Sanad2Del where  (code_s= '" & Val(TextBox1.Text) & "' ) and (mab_bad>0 or  mab_bas>0)  and ( code_mh='0' or code_mh is null)and code_g in (select code_g from ertabat_zirgroh_vabaste where ertabat='1' and code_g=Sanad2Del.code_g  and code_k=Sanad2Del.code_k and code_m=Sanad2Del.code_m and code_t=Sanad2Del.code_t and code_t2=Sanad2Del.code_t2 and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_s,r", DataType.DataTable)
                     If Not NoeVorod = 1 And NoeMali = 1 And salmali >= 1399 Then
                         ' Under the same gate, any code_g 8 row with an amount and no code_mh also
                         ' needs a linked account.
-                        dt1 = objDbfunctions.FunQry("SELECT     code_h  FROM         sanad where  (code_s= '" & Val(TextBox1.Text) & "' ) and (mab_bad>0 or  mab_bas>0)  and ( code_mh='0' or code_mh is null) and code_g =8  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_s,r", DataType.DataTable)
+                        dt1 = objDbfunctions.FunQry("SELECT     code_h  FROM         Sanad2Del where  (code_s= '" & Val(TextBox1.Text) & "' ) and (mab_bad>0 or  mab_bas>0)  and ( code_mh='0' or code_mh is null) and code_g =8  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_s,r", DataType.DataTable)
 
                     End If
                     ' These codes are joined with " - ", while the row numbers above use " , ".
@@ -327,7 +327,7 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         ' Reached when chek_date rejects TextBox2.
-                        Pmsgbox.ShowMessage(1, "سند شماره " & TextBox1.Text & " تراز نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Pmsgbox.ShowMessage(1, "تاریخ سند شماره " & TextBox1.Text & " معتبر نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
 
                     End If
