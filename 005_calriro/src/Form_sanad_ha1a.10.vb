@@ -74,11 +74,14 @@ Partial Public Class Form_sanad_ha1a
             Dim report As New sanad_kol_moein_tafsily_asli_vabaste_a4S
 
             Try
-                ' Any error opening the connection is ignored. The Fill calls that follow then
-                ' fail inside their own Try, and the report is built from whichever tables did
-                ' fill.
+                ' An error opening the connection is shown and the print stops there, before
+                ' anything is built or logged.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             ' DataSetSanad supplies the chap_sanad, dehyari, samat and Emza tables that this
@@ -92,6 +95,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 adapter.Fill(dataset.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             '______________________________________________
@@ -236,6 +243,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
         '________________________________________________
