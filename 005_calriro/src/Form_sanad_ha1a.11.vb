@@ -94,7 +94,7 @@ Partial Public Class Form_sanad_ha1a
 
         ' Proceeds when sh is set, or when the row has a positive amount in cell 6, passes
         ' TestShartBank and has a code in cell 11.
-        If DataGridView1.Rows.Count > 0 And (sh = True Or (CDec(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 0 And TestShartBank() = True And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) > 0)) Then
+        If DataGridView1.Rows.Count > 0 AndAlso (sh = True OrElse (CDec(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 0 And TestShartBank() = True And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) > 0)) Then
             Try
                 If Not DataGridView1.CurrentCell.Selected Then
                     Pmsgbox.ShowMessage(1, "لطفا سطر مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -115,7 +115,7 @@ Partial Public Class Form_sanad_ha1a
 
             ' On a registered voucher, a row not yet marked in cell 13 may only be edited if it
             ' meets the bank-row condition.
-            If Not chek And CheckBox2.Checked = True And Not (CDec(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 0 And TestShartBank() = True And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) > 0) Then
+            If Not chek AndAlso CheckBox2.Checked = True AndAlso Not (CDec(DataGridView1.CurrentRow.Cells(6).Value.ToString) > 0 And TestShartBank() = True And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) > 0) Then
                 Exit Sub
             End If
 
