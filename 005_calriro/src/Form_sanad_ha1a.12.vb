@@ -123,9 +123,9 @@ Partial Public Class Form_sanad_ha1a
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)
                         dt10r = objDbfunctions.FunQry("SELECT  vagh name_m ,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(h).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         ' The placeholder row keeps the Rows(0) reads below from failing when a
-                        ' petty-cash or prepayment line has no cheque details. Its phone value 0
-                        ' is not blank, so the address text becomes the phone label followed by 0.
-                        If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", 0, ""})
+                        ' petty-cash or prepayment line has no cheque details. Its phone value
+                        ' is empty, so the address text is used without the phone label.
+                        If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
                         p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
@@ -145,7 +145,7 @@ Partial Public Class Form_sanad_ha1a
                         dt10d_t = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(h).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(h).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(h).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(h).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(h).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(h).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(h).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)
                         dt10r = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(h).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
-                        If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", 0, ""})
+                        If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
                         p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
