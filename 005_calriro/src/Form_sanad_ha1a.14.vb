@@ -752,10 +752,8 @@ b1:
             ' The certificate text carries the payee name and the slot 1 amount in words. For a
             ' matched payment row it also carries the slot 1 cheque number.
             If Flage_Qbank = True Then
-                ' Dt still holds the moshakashat_chek_k result of the last row that filled a slot,
-                ' so its first column is that row's payee. ma_h and shomare_Chek always describe
-                ' slot 1.
-                ma_hf = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(Dt.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(ma_h) & " بموجب چک شماره " & shomare_Chek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                ' name_m, ma_h and shomare_Chek always describe slot 1.
+                ma_hf = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(name_m) & " گواهی مینمایم مبلغ بحروف " & Trim(ma_h) & " بموجب چک شماره " & shomare_Chek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
 
                 ma_hf = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(Dt.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(ma_h) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
