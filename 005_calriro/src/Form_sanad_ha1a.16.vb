@@ -322,6 +322,9 @@ Partial Public Class Form_sanad_ha1a
         Form_gozaresh.CrystalReportViewer1.ReportSource = cn
         ' The report opens modally, so this handler finishes only after the viewer is closed.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        cn.Close()
+        cn.Dispose()
 
     End Sub
 
