@@ -61,9 +61,9 @@ Partial Public Class Form_sanad_ha1a
 
                         ' A line is flagged when its debit is not the sum of its positive split
                         ' amounts, or its credit is not the sum of its negated split amounts. If a
-                        ' line has no split rows, SUM yields NULL, NOT IN against NULL is never
-                        ' true, and this probe does not flag it.
-                        stqq1 = " SELECT         r  FROM            sanad2 as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select sum( mab) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select sum( - mab) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
+                        ' line has no split rows, the sum is taken as 0, so this probe flags a
+                        ' line with an amount.
+                        stqq1 = " SELECT         r  FROM            sanad2 as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select isnull(sum( mab),0) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select isnull(sum( - mab),0) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
                         Dim Tsanad5 As New DataTable
 
                         Tsanad5 = objDbfunctions.FunQry(stqq1, DataType.DataTable)
@@ -205,7 +205,7 @@ Partial Public Class Form_sanad_ha1a
                             ' The three probes are rerun against the repaired data. Anything still
                             ' failing blocks posting and lists its row numbers r.
                             hz = ""
-                            stqq1 = " SELECT         r  FROM            sanad2 as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select sum( mab) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select sum( - mab) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
+                            stqq1 = " SELECT         r  FROM            sanad2 as a WHERE    (code_s= '" & Val(TextBox1.Text) & "' )  and salmali='" & id_salmali & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   (code_g = 8) AND (code_goroh = 8) AND (((mab_bad > 0) and mab_bad not in (select isnull(sum( mab),0) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r)) or ((mab_bas > 0) and mab_bas not in (select isnull(sum( - mab),0) from   sanad2markazhazine where a.salmali=salmali and a.code_s=code_s and a.r=r))) "
                             Tsanad5 = objDbfunctions.FunQry(stqq1, DataType.DataTable)
                             If Tsanad5.Rows.Count > 0 Then
                                 For i As Integer = 0 To Tsanad5.Rows.Count - 1
