@@ -131,6 +131,11 @@ Partial Public Class Form_sanad_ha1a
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Dim r As Integer = Val(DataGridView1.CurrentRow.Cells(18).Value.ToString)
+                SanadTable("update sanad2 set r=r-1 where r>@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+                SanadTable("update sanad2markazhazine set r=r-1 where r>@r and code_s=@code_s and salmali=@salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy", "@r", r, "@code_s", Val(TextBox1.Text))
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             db_show()
             Try
