@@ -178,9 +178,9 @@ Partial Public Class Form_shomaregozari_asnad1
                     sh += " update vosol_bargashti1 set code_s='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_s='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update odat_chek_dayafti1 set code_s='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_s='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update SoratAglam1 set IdSanad='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where IdSanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
-                    sh += " update SoratAglam2 set code_ssanad='" & (i + 1 + acount) & "' where code_ssanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                    sh += " update SoratAglam2 set code_ssanad='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_ssanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update DaramadTax1 set IdSanad='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where IdSanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
-                    sh += " update DaramadTax2 set code_ssanad='" & (i + 1 + acount) & "' where code_ssanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
+                    sh += " update DaramadTax2 set code_ssanad='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_ssanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update sanad2markazhazine set code_s='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_s='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update sanadmadarekpayvast set code_s='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where code_s='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                     sh += " update p_As_Pardakht_alalhasab set sh_sanad='" & (i + 1 + acount + Val(TextBox1.Text)) & "' where sh_sanad='" & Trim(saDs.Tables("anbar").Rows(i)(0).ToString) & "' and salmali='" & set_data.id_salmali.ToString & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
@@ -291,13 +291,23 @@ Partial Public Class Form_shomaregozari_asnad1
                 .CommandType = CommandType.Text
 
             End With
+            Dim tr As SqlClient.SqlTransaction = Nothing
             Try
 
+                tr = sqlCmd1.Connection.BeginTransaction()
+                sqlCmd1.Transaction = tr
                 sqlCmd1.ExecuteNonQuery()
+                tr.Commit()
 
             Catch ex As Exception
-                ' A failure here is only reported. The method still reaches bar(), and any rows
-                ' already compressed stay as they are.
+                ' A failure here is reported and the pass-two changes are rolled back. The method
+                ' still reaches bar().
+                If tr IsNot Nothing Then
+                    Try
+                        tr.Rollback()
+                    Catch
+                    End Try
+                End If
                 Pmsgbox.ShowMessage(1, "شماره گذاری سند انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
