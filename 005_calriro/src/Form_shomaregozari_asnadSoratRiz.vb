@@ -352,7 +352,7 @@ Public Class Form_shomaregozari_asnadSoratRiz
             ' Phase one: every sheet, taken in date order, moves to a number above the current
             ' maximum. With max 40 (mysh 41), three sheets 7, 3, 12 become 42, 43, 44. Because no
             ' target number is already in use, the per-row updates cannot merge two sheets.
-            For i As Integer = 0 To ds.Tables("anbar").Rows.Count
+            For i As Integer = 0 To ds.Tables("anbar").Rows.Count - 1
 
                 Try
                     ' Rows are matched by their old code_s. All three updates for one sheet must
