@@ -75,6 +75,9 @@ Partial Public Class Form_Show_Taraz2
             ' ShowDialog blocks until the viewer is closed, so the next visible form's report is
             ' built only after this one is dismissed. The same viewer form is reused each time.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
 
         End If
