@@ -40,6 +40,9 @@ Partial Public Class Form_sorataglam2
 
 
         Dim DS As New DataSetSoratRiz()
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        DS.EnforceConstraints = False
 
         Dim com1 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
         AddGovahiLocationParameters(com1.SelectCommand)
@@ -47,7 +50,10 @@ Partial Public Class Form_sorataglam2
         Try
             com1.Fill(DS.Tables("dehyari"))
 
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
         Dim com2 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
         com2.SelectCommand.Parameters.AddWithValue("@code_s", CStr(Val(TextBox1.Text)))
@@ -56,7 +62,10 @@ Partial Public Class Form_sorataglam2
         Dim dt2 As New DataTable
         Try
             com2.Fill(DS.Tables("SoratAglam1"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Try
@@ -80,7 +89,10 @@ Partial Public Class Form_sorataglam2
         Dim dt3 As New DataTable
         Try
             com3.Fill(DS.Tables("SoratAglam2"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Dim com4 As New SqlDataAdapter(" select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
@@ -90,7 +102,10 @@ Partial Public Class Form_sorataglam2
         Try
             com4.Fill(DS.Tables("code_hasab"))
 
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         rpt.SetDataSource(DS)
@@ -118,7 +133,7 @@ Partial Public Class Form_sorataglam2
             rpt.SetParameterValue("nomayeshtarikh", Ch2.Checked)
             rpt.SetParameterValue("NEShSo", NEShSo)
             Dim dtabs As New DataTable
-            dtabs = objdbfunctions.FunQry("SELECT vagh  from moshakashat_chek_k where salmali=" & id_salmali & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and r=" & RSanad & " and code_s=" & Trim(DataGridView1.Rows(0).Cells(19).Value.ToString) & "", ClsFunction.DataType.DataTable)
+            dtabs = objdbfunctions.FunQry("SELECT vagh  from moshakashat_chek_k where salmali=" & id_salmali & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and r=" & RSanad & " and code_s=" & Val(DataGridView1.Rows(0).Cells(19).Value.ToString) & "", ClsFunction.DataType.DataTable)
             If dtabs.Rows.Count > 0 Then
                 rpt.SetParameterValue("vagh", Trim(dtabs.Rows(0)("vagh").ToString))
             Else
@@ -141,6 +156,10 @@ Partial Public Class Form_sorataglam2
                 rpt.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            rpt.Close()
+            rpt.Dispose()
         End Try
 
 
@@ -164,6 +183,9 @@ Partial Public Class Form_sorataglam2
 
 
         Dim DS As New DataSetSoratRiz()
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        DS.EnforceConstraints = False
 
         Dim com1 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
         AddGovahiLocationParameters(com1.SelectCommand)
@@ -171,7 +193,10 @@ Partial Public Class Form_sorataglam2
         Try
             com1.Fill(DS.Tables("dehyari"))
 
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
         Dim com2 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
         com2.SelectCommand.Parameters.AddWithValue("@code_s", CStr(Val(TextBox1.Text)))
@@ -180,7 +205,10 @@ Partial Public Class Form_sorataglam2
         Dim dt2 As New DataTable
         Try
             com2.Fill(DS.Tables("SoratAglam1"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Try
@@ -209,7 +237,10 @@ Partial Public Class Form_sorataglam2
         Dim dt3 As New DataTable
         Try
             com3.Fill(DS.Tables("SoratAglam2"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Dim com4 As New SqlDataAdapter(" select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
@@ -219,7 +250,10 @@ Partial Public Class Form_sorataglam2
         Try
             com4.Fill(DS.Tables("code_hasab"))
 
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         rpt.SetDataSource(DS)
@@ -243,7 +277,7 @@ Partial Public Class Form_sorataglam2
             End If
 
 
-            dtab2 = objdbfunctions.FunQry(" select name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(0).Cells(14).Value.ToString) & "'and code_k='" & Trim(DataGridView1.Rows(0).Cells(15).Value.ToString) & "'and code_m='" & Trim(DataGridView1.Rows(0).Cells(16).Value.ToString) & "'and code_t='" & Trim(DataGridView1.Rows(0).Cells(17).Value.ToString) & "' and code_t2='" & Trim(DataGridView1.Rows(0).Cells(18).Value.ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+            dtab2 = objdbfunctions.FunQry(" select name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(0).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(0).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(0).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(0).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(0).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtab2.Rows.Count > 0 Then
                 rpt.SetParameterValue("namep", Trim(dtab2.Rows(0)("name_h").ToString))
             Else
@@ -266,6 +300,10 @@ Partial Public Class Form_sorataglam2
                 rpt.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            rpt.Close()
+            rpt.Dispose()
         End Try
 
     End Sub
