@@ -35,18 +35,25 @@ Partial Public Class Form_sorataglam2
         If dtm.Rows.Count > 0 Then nemayesh_salamij = False
         Dim rpt_sorat_riz As New SorratMasraf
         Try
-            ' Open errors are swallowed, and each Fill below is wrapped as well. The report is
-            ' still built from whatever tables did load.
+            ' An open error, or a Fill error below, is shown to the user and the report is not
+            ' built.
             If con.State = ConnectionState.Closed Then con.Open()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         Dim dth5 As New DataSetSoratRiz
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        dth5.EnforceConstraints = False
         Dim dt4 As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
         AddAreaParameters(dt4.SelectCommand)
         Dim dak_masraf As New DataTable()
         Try
             dt4.Fill(dth5.Tables("dehyari"))
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
 
         End Try
         Dim dt As New SqlClient.SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
@@ -58,6 +65,8 @@ Partial Public Class Form_sorataglam2
         Try
             dt.Fill(dth5.Tables("SoratAglam1"))
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
 
         End Try
         Try
@@ -83,6 +92,8 @@ Partial Public Class Form_sorataglam2
         Try
             dt1.Fill(dth5.Tables("SoratAglam2"))
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
 
         End Try
 
@@ -93,6 +104,8 @@ Partial Public Class Form_sorataglam2
         Try
             dth3.Fill(dth5.Tables("code_hasab"))
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
 
         End Try
 
@@ -197,8 +210,8 @@ Partial Public Class Form_sorataglam2
                 con1.Parameters.AddWithValue("@code_t", Val(dt.Rows(i).Item(7).ToString))
                 con1.Parameters.AddWithValue("@code_mh", Val(dt.Rows(i).Item(8).ToString))
                 con1.Parameters.AddWithValue("@sharh_articl", Trim(dt.Rows(i).Item(9).ToString))
-                ' CDec throws on an empty or null mab_bad, which ends the paste partway through.
-                con1.Parameters.AddWithValue("@mab_bad", CDec(dt.Rows(i).Item(10).ToString))
+                ' An empty or null mab_bad is pasted as 0.
+                con1.Parameters.AddWithValue("@mab_bad", If(Trim(dt.Rows(i).Item(10).ToString) = "", 0D, CDec(dt.Rows(i).Item(10).ToString)))
                 con1.Parameters.AddWithValue("@code_h_m", Trim(dt.Rows(i).Item(11).ToString))
                 con1.Parameters.AddWithValue("@name_h_m", Trim(dt.Rows(i).Item(12).ToString))
                 con1.Parameters.AddWithValue("@code_a", code_a)
