@@ -22,24 +22,30 @@ Partial Public Class Form_sorataglam2
             Dim rp1 As New Sanade_DarKhastKHaridTadad
             Try
                 ' The shared connection is opened only when it is closed, so an open connection is
-                ' reused. An error here is dropped, and each fill below catches its own failure,
-                ' so the report still runs with whatever tables did load.
+                ' reused. An error here is dropped. A failed dehyari fill stops with a message,
+                ' while the other fills catch their own failure, so the report runs with whatever
+                ' tables did load.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
             End Try
             ' The typed dataset's tables are filled by name: dehyari, SoratAglam1, SoratAglam2 and
             ' code_hasab. These names have to match the dataset, or the fill has no target table.
             Dim ds1 As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds1.EnforceConstraints = False
             ' Every query in this method filters on the same five codes: code_a, code_sh, code_b,
             ' code_da and code_dy. Each value has its single quotes doubled, so a quote inside a
             ' value stays within the SQL string literal.
             Dim da0 As New SqlDataAdapter("select  * from  dehyari  where   code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", Fensaro.set_data.con)
             Dim dt0 As New DataTable
             Try
-                ' A failed fill is ignored, and its table is left empty for the report.
+                ' A failed fill is shown to the user, and nothing is previewed or printed.
                 da0.Fill(ds1.Tables("dehyari"))
-            Catch
-
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rp1.Dispose()
+                Exit Sub
             End Try
 
             ' code_s comes from Val(TextBox1.Text), so text that is not a number gives 0, and
@@ -124,7 +130,7 @@ Partial Public Class Form_sorataglam2
             ' as numbers, while the five codes are compared as trimmed strings.
             rp1.RecordSelectionFormula = "{SoratAglam1.salmali}=" & Trim(id_salmali) & " and {SoratAglam1.code_s}=" & Val(TextBox1.Text) & " and {SoratAglam1.code_a}='" & Trim(code_a) & "' and {SoratAglam1.code_sh}='" & Trim(code_sh) & "' and {SoratAglam1.code_b}='" & Trim(code_b) & "' and {SoratAglam1.code_da}='" & Trim(code_da) & "' and {SoratAglam1.code_dy}='" & Trim(code_dy) & "'"
             Try
-                ' Any error while previewing or printing is dropped, and the method simply ends.
+                ' Any error while previewing or printing is shown to the user, and the method ends.
                 If noechap = 0 Then
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rp1
@@ -134,6 +140,10 @@ Partial Public Class Form_sorataglam2
                     rp1.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                rp1.Close()
+                rp1.Dispose()
             End Try
         ElseIf formatDarkhastKharid = 1 Then
             ' This layout loads the same data as layout 0, then adds the approval notes p1 to p4.
