@@ -86,8 +86,8 @@ Partial Public Class Form_sanad_ha1a
                 ' and nmzirgroh. The deepest level found wins, and only that name is appended to
                 ' the path. Level 1 needs code_m1 = 0 and level 2 needs code_m1 > 0 with code_m2 =
                 ' 0; levels 3 and 4 follow the same pattern. Only the level-1 query also requires
-                ' code_m > 0. In this branch every level line shows the grid's column 15 as its
-                ' code.
+                ' code_m > 0. Each level line shows its own code: column 15 for level 1, columns
+                ' 20 to 22 for levels 2 to 4.
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where code_m>0 and  salmali=" & Trim(set_data.id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString()) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_m1=0 ", ClsFunction.DataType.DataTable)
                 If dtab3.Rows.Count > 0 Then
                     TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح1 :" & Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
@@ -99,20 +99,20 @@ Partial Public Class Form_sanad_ha1a
 
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(set_data.id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString()) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString) & "'  and code_m1>0  and code_m2=0  ", ClsFunction.DataType.DataTable)
                 If dtab3.Rows.Count > 0 Then
-                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح2 :" & Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
+                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح2 :" & Trim(DataGridView1.CurrentRow.Cells(20).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
                     NameHesab = Trim(dtab3.Rows(0).Item("name_m").ToString)
                     nmzirgroh = Trim(dtab3.Rows(0).Item("name_m").ToString)
                 End If
 
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(set_data.id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString()) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString) & "'  and code_m2='" & Val(DataGridView1.CurrentRow.Cells(21).Value.ToString) & "'  and code_m2>0  and code_m3=0  ", ClsFunction.DataType.DataTable)
                 If dtab3.Rows.Count > 0 Then
-                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح3 :" & Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
+                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح3 :" & Trim(DataGridView1.CurrentRow.Cells(21).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
                     NameHesab = Trim(dtab3.Rows(0).Item("name_m").ToString)
                     nmzirgroh = Trim(dtab3.Rows(0).Item("name_m").ToString)
                 End If
                 dtab3 = objDbfunctions.FunQry(" select code_m,name_m from zirgroh_vabaste where salmali=" & Trim(set_data.id_salmali) & "  and code_groh='" & Val(DataGridView1.CurrentRow.Cells(14).Value.ToString()) & "' and code_m='" & Val(DataGridView1.CurrentRow.Cells(15).Value.ToString()) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_m1='" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString) & "'  and code_m2='" & Val(DataGridView1.CurrentRow.Cells(21).Value.ToString) & "'  and code_m3='" & Val(DataGridView1.CurrentRow.Cells(22).Value.ToString) & "'   and code_m3>0 ", ClsFunction.DataType.DataTable)
                 If dtab3.Rows.Count > 0 Then
-                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح4 :" & Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
+                    TextBoxX1.Text = TextBoxX1.Text & Environment.NewLine & "سطح4 :" & Trim(DataGridView1.CurrentRow.Cells(22).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString)
                     NameHesab = Trim(dtab3.Rows(0).Item("name_m").ToString)
                     nmzirgroh = Trim(dtab3.Rows(0).Item("name_m").ToString)
                 End If
@@ -245,6 +245,8 @@ Partial Public Class Form_sanad_ha1a
             ' this line and leaves column 3 unchanged.
             DataGridView1.CurrentRow.Cells(3).Value = yy1
         Catch ex As Exception
+            ListBox1.Items.Clear()
+            TextBoxX1.Clear()
         End Try
 
         Dim dtanbar As New DataTable
@@ -459,6 +461,7 @@ Partial Public Class Form_sanad_ha1a
                 TextBoxX4.Clear()
             End If
         Catch ex As Exception
+            TextBoxX4.Clear()
         End Try
 
         Try
@@ -466,7 +469,7 @@ Partial Public Class Form_sanad_ha1a
             ' For column 2 with a positive value, this recomputes TextBoxX3 per group and subgroup
             ' (code_goroh, code_zirgoroh) from sanad. It replaces whatever the column-1 block
             ' wrote. Exit Sub then skips the final clearing block.
-            If DataGridView1.CurrentCell.ColumnIndex = 2 And Val(DataGridView1.CurrentCell.Value.ToString) > 0 Then
+            If DataGridView1.CurrentCell.ColumnIndex = 2 AndAlso Val(DataGridView1.CurrentCell.Value.ToString) > 0 Then
 
                 dtanbar = objDbfunctions.FunQry(" select mab_bad,mab_bas from sanad where date_s<='" & Trim(TextBox2.Text).Replace("'", "''") & "' and salmali=" & Trim(set_data.id_salmali.ToString) & " and code_g='" & Trim(DataGridView1.CurrentRow.Cells(8).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.CurrentRow.Cells(16).Value.ToString).Replace("'", "''") & "' and code_goroh='" & Trim(DataGridView1.CurrentRow.Cells(14).Value.ToString).Replace("'", "''") & "' and code_zirgoroh='" & Trim(DataGridView1.CurrentRow.Cells(15).Value.ToString).Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                 If dtanbar.Rows.Count > 0 Then
