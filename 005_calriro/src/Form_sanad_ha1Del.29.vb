@@ -39,10 +39,12 @@ Partial Public Class Form_sanad_ha1Del
 
             Dim dt8 As New DataTable
             Try
-                ' A failed fill is swallowed. The table stays empty and the report still prints.
+                ' A failed fill is shown and the print stops, so no order prints without the
+                ' company row.
                 da.Fill(DtSet.Tables("dehyari"))
-            Catch
-
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         Else
             Dim da As SqlDataAdapter = New SqlDataAdapter("select  * from  dehyari  where   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", Fensaro.set_data.con)
