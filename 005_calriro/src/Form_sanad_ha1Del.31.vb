@@ -44,9 +44,8 @@ Partial Public Class Form_sanad_ha1Del
                     chek = False
                 End Try
 
-                ' A null in column 5 throws here. The outer catch then ends the handler and shows
-                ' the error message.
-                If (CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0) Then
+                ' A blank or null amount in column 5 counts as no amount, so nothing is printed.
+                If (Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value).Trim <> "" AndAlso CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString) > 0) Then
                     Dim dtshar As New DataTable
                     ' Quotes in the text codes are doubled so they stay inside the SQL literals.
                     ' Val turns column 17 and TextBox1 into numbers, so "12abc" becomes 12 and
