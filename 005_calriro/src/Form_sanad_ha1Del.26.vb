@@ -154,7 +154,7 @@ Partial Public Class Form_sanad_ha1Del
         For i2 = 0 To DataGridView1.Rows.Count - 1
             ' Only lines with a positive amount in column 4 are candidates. When any row is ticked
             ' in column 18 (i = 1), only ticked rows count; otherwise every row does.
-            If CDec(DataGridView1.Rows(i2).Cells(4).Value.ToString) > 0 And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
+            If Convert.ToString(DataGridView1.Rows(i2).Cells(4).Value).Trim <> "" AndAlso CDec(DataGridView1.Rows(i2).Cells(4).Value.ToString) > 0 And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
                 If set_narmafzar.NoeMali = 3 Then
                     ' The rows are ordered by r, so index 0 is r 9 (or 10), index 1 is r 11 and
                     ' index 2 is r 12, and each is labelled by its own r. If one r is absent, the
@@ -222,7 +222,7 @@ Partial Public Class Form_sanad_ha1Del
         For i2 = 0 To DataGridView1.Rows.Count - 1
             ' A cheque line needs column 12 ticked and a positive amount in column 5, under the
             ' same row filter. Only the first such line is used.
-            If DataGridView1.Rows(i2).Cells(12).Value = True And CDec(DataGridView1.Rows(i2).Cells(5).Value.ToString) > 0 And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
+            If Convert.ToString(DataGridView1.Rows(i2).Cells(5).Value).Trim <> "" AndAlso DataGridView1.Rows(i2).Cells(12).Value = True And CDec(DataGridView1.Rows(i2).Cells(5).Value.ToString) > 0 And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
                 ' A later qualifying cheque line never overwrites these values, because the loop
                 ' exits after the first one.
                 sh_shek = DataGridView1.Rows(i2).Cells(6).Value.ToString.Trim
