@@ -12,6 +12,17 @@ Imports Newtonsoft.Json.Converters
 
 Partial Public Class Form_sanad_ha1a
 
+    Private Function KolByR(ByVal r As String) As String
+        Select Case Val(r)
+            Case 11
+                Return "سند پرداخت وجوه غیر قطعی - علی الحساب"
+            Case 12
+                Return "سند پرداخت وجوه غیر قطعی - پیش پرداخت"
+            Case Else
+                Return "سند پرداخت وجوه غیر قطعی - تنخواه گردان"
+        End Select
+    End Function
+
     Private Sub سندهزینهغیرقطعیToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles سندهزینهغیرقطعیToolStripMenuItem.Click
         ' Printing is allowed only for a voucher already marked as registered through CheckBox2.
         If CheckBox2.Checked = False Then
@@ -150,18 +161,17 @@ Partial Public Class Form_sanad_ha1a
             ' non-numeric cell.
             If CDec(DataGridView1.Rows(i).Cells(5).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
                 If set_narmafzar.NoeMali = 3 Then
-                    dt1 = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2 from  pish_farz where (r='9' or r='11' or r='12')  and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by r  ", DataType.DataTable)
+                    dt1 = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='9' or r='11' or r='12')  and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by r  ", DataType.DataTable)
                 Else
-                    dt1 = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2 from  pish_farz where (r='10' or r='11' or r='12')   and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by r  ", DataType.DataTable)
+                    dt1 = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='10' or r='11' or r='12')   and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by r  ", DataType.DataTable)
                 End If
                 Try
                     ' Rows of dt1 are read by position after "order by r", so index 0 is the r 9
-                    ' or r 10 row, index 1 is r 11 and index 2 is r 12. Each label below depends
-                    ' on all three rows being present. A zero code_m, code_t or code_t2 in
-                    ' pish_farz matches any value in the grid row, while code_g and code_k must
-                    ' always match exactly.
+                    ' or r 10 row, index 1 is r 11 and index 2 is r 12, and each is labelled by its
+                    ' own r. A zero code_m, code_t or code_t2 in pish_farz matches any value in the
+                    ' grid row, while code_g and code_k must always match exactly.
                     If Val(dt1.Rows(0).Item(0).ToString) = Val(DataGridView1.Rows(i).Cells(8).Value.ToString) And Val(dt1.Rows(0).Item(1).ToString) = Val(DataGridView1.Rows(i).Cells(9).Value.ToString) And (Val(dt1.Rows(0).Item(2).ToString) = 0 Or Val(dt1.Rows(0).Item(2).ToString) = Val(DataGridView1.Rows(i).Cells(10).Value.ToString)) And (Val(dt1.Rows(0).Item(3).ToString) = 0 Or Val(dt1.Rows(0).Item(3).ToString) = Val(DataGridView1.Rows(i).Cells(11).Value.ToString)) And (Val(dt1.Rows(0).Item(4).ToString) = 0 Or Val(dt1.Rows(0).Item(4).ToString) = Val(DataGridView1.Rows(i).Cells(16).Value.ToString)) Then
-                        Noesanad = "سند پرداخت وجوه غیر قطعی - تنخواه گردان"
+                        Noesanad = KolByR(dt1.Rows(0).Item(5).ToString)
                         shsaf = DataGridView1.Rows(i).Cells(4).Value.ToString.Trim
                         mab1 = DataGridView1.Rows(i).Cells(5).Value.ToString
                         dt_h = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i).Cells(16).Value.ToString) & "' and      salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
@@ -178,7 +188,7 @@ Partial Public Class Form_sanad_ha1a
 
                 Try
                     If Val(dt1.Rows(1).Item(0).ToString) = Val(DataGridView1.Rows(i).Cells(8).Value.ToString) And Val(dt1.Rows(1).Item(1).ToString) = Val(DataGridView1.Rows(i).Cells(9).Value.ToString) And (Val(dt1.Rows(1).Item(2).ToString) = 0 Or Val(dt1.Rows(1).Item(2).ToString) = Val(DataGridView1.Rows(i).Cells(10).Value.ToString)) And (Val(dt1.Rows(1).Item(3).ToString) = 0 Or Val(dt1.Rows(1).Item(3).ToString) = Val(DataGridView1.Rows(i).Cells(11).Value.ToString)) And (Val(dt1.Rows(1).Item(4).ToString) = 0 Or Val(dt1.Rows(1).Item(4).ToString) = Val(DataGridView1.Rows(i).Cells(16).Value.ToString)) Then
-                        Noesanad = "سند پرداخت وجوه غیر قطعی - علی الحساب"
+                        Noesanad = KolByR(dt1.Rows(1).Item(5).ToString)
                         shsaf = DataGridView1.Rows(i).Cells(4).Value.ToString.Trim
                         mab1 = DataGridView1.Rows(i).Cells(5).Value.ToString
 
@@ -193,7 +203,7 @@ Partial Public Class Form_sanad_ha1a
                 End Try
                 Try
                     If Val(dt1.Rows(2).Item(0).ToString) = Val(DataGridView1.Rows(i).Cells(8).Value.ToString) And Val(dt1.Rows(2).Item(1).ToString) = Val(DataGridView1.Rows(i).Cells(9).Value.ToString) And (Val(dt1.Rows(2).Item(2).ToString) = 0 Or Val(dt1.Rows(2).Item(2).ToString) = Val(DataGridView1.Rows(i).Cells(10).Value.ToString)) And (Val(dt1.Rows(2).Item(3).ToString) = 0 Or Val(dt1.Rows(2).Item(3).ToString) = Val(DataGridView1.Rows(i).Cells(11).Value.ToString)) And (Val(dt1.Rows(2).Item(4).ToString) = 0 Or Val(dt1.Rows(2).Item(4).ToString) = Val(DataGridView1.Rows(i).Cells(16).Value.ToString)) Then
-                        Noesanad = "سند پرداخت وجوه غیر قطعی - پیش پرداخت"
+                        Noesanad = KolByR(dt1.Rows(2).Item(5).ToString)
                         shsaf = DataGridView1.Rows(i).Cells(4).Value.ToString.Trim
                         mab1 = DataGridView1.Rows(i).Cells(5).Value.ToString
 
