@@ -157,9 +157,9 @@ Partial Public Class Form_sanad_ha1a
         Noesanad = "" : name_bas = "" : name_bas_shek = "" : vagh = "" : code_bas = "" : code_bas_shek = "" : mab1 = 0 : mab2 = 0 : shsaf = "" : Codeha = "" : address = ""
         For i = 0 To DataGridView1.Rows.Count - 1
             ' When any row is ticked in column 19, only ticked rows are considered. Otherwise
-            ' every row with a positive debit in column 5 is. CDec throws on an empty or
-            ' non-numeric cell.
-            If CDec(DataGridView1.Rows(i).Cells(5).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
+            ' every row with a positive debit in column 5 is. A blank or null amount counts as
+            ' none; CDec throws on a non-numeric cell.
+            If Convert.ToString(DataGridView1.Rows(i).Cells(5).Value).Trim <> "" AndAlso CDec(DataGridView1.Rows(i).Cells(5).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
                 If set_narmafzar.NoeMali = 3 Then
                     dt1 = objDbfunctions.FunQry("select code_g,code_k,code_m,code_t,code_t2,r from  pish_farz where (r='9' or r='11' or r='12')  and  salmali='" & id_salmali & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  order by r  ", DataType.DataTable)
                 Else
@@ -222,7 +222,7 @@ Partial Public Class Form_sanad_ha1a
             ' The cheque side is the first row flagged in column 13 with a positive credit in
             ' column 6, under the same column-19 selection rule as the debit scan. Its description
             ' overwrites shsaf from the debit row.
-            If DataGridView1.Rows(i).Cells(13).Value = True And CDec(DataGridView1.Rows(i).Cells(6).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
+            If Convert.ToString(DataGridView1.Rows(i).Cells(6).Value).Trim <> "" AndAlso DataGridView1.Rows(i).Cells(13).Value = True And CDec(DataGridView1.Rows(i).Cells(6).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
 
                 sh_shek = DataGridView1.Rows(i).Cells(7).Value.ToString.Trim
                 shsaf = DataGridView1.Rows(i).Cells(4).Value.ToString.Trim
