@@ -143,7 +143,7 @@ Partial Public Class Form_shomaregozari_asnad1
             ' vouchers become 52, 53 and 54. With start 10 and the same highest number, they
             ' become 62, 63 and 64. Each update matches on the old number, so two vouchers sharing
             ' a number both move on the first match and remain duplicates.
-            For i As Integer = 0 To saDs.Tables("anbar").Rows.Count
+            For i As Integer = 0 To saDs.Tables("anbar").Rows.Count - 1
                 ' Statements are only appended here; nothing reaches the server until the whole
                 ' batch is sent below.
                 Try
