@@ -209,17 +209,24 @@ Partial Public Class Form_shomaregozari_asnad1
                 .CommandText = sh
 
             End With
+            Dim tr As SqlClient.SqlTransaction = Nothing
             Try
 
-                ' No transaction is opened here, so statements that completed before an error keep
-                ' their effect.
+                ' Both passes run in one transaction, so a failure in either leaves every number
+                ' as it was.
+                tr = sqlCmd2.Connection.BeginTransaction()
+                sqlCmd2.Transaction = tr
                 sqlCmd2.ExecuteNonQuery()
 
             Catch ex As Exception
+                If tr IsNot Nothing Then
+                    Try
+                        tr.Rollback()
+                    Catch
+                    End Try
+                End If
                 Pmsgbox.ShowMessage(1, "شماره گذاری سند انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' Leaving here skips pass two, so after a failure the vouchers already moved keep
-                ' their temporary numbers. Only the backup, when one was taken, holds the earlier
-                ' numbers.
+                ' Leaving here skips pass two. The rollback has put the earlier numbers back.
                 Exit Sub
             End Try
 
@@ -291,17 +298,15 @@ Partial Public Class Form_shomaregozari_asnad1
                 .CommandType = CommandType.Text
 
             End With
-            Dim tr As SqlClient.SqlTransaction = Nothing
             Try
 
-                tr = sqlCmd1.Connection.BeginTransaction()
                 sqlCmd1.Transaction = tr
                 sqlCmd1.ExecuteNonQuery()
                 tr.Commit()
 
             Catch ex As Exception
-                ' A failure here is reported and the pass-two changes are rolled back. The method
-                ' still reaches bar().
+                ' A failure here is reported and both passes are rolled back. The method still
+                ' reaches bar().
                 If tr IsNot Nothing Then
                     Try
                         tr.Rollback()
