@@ -201,12 +201,22 @@ Public Class Form_shomaregozari_asnadSoratRiz
                 qury = qury & " update SoratAglam2 set code_s=code_s+" & Val(TextBox2.Text) & " where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                 qury = qury & " update sanad2 set sh_atf=sh_atf+" & Val(TextBox2.Text) & " where  noe_atf=N'صورت اقلام' and  sh_atf  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                 Dim comand As New SqlCommand
+                Dim tr As SqlTransaction = Nothing
                 comand.Connection = ClsFunction.setcon()
                 comand.CommandText = qury
                 comand.CommandType = CommandType.Text
                 Try
+                    tr = comand.Connection.BeginTransaction()
+                    comand.Transaction = tr
                     comand.ExecuteNonQuery()
+                    tr.Commit()
                 Catch ex As Exception
+                    If tr IsNot Nothing Then
+                        Try
+                            tr.Rollback()
+                        Catch
+                        End Try
+                    End If
                     Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
                 End Try
             Else
@@ -223,12 +233,22 @@ Public Class Form_shomaregozari_asnadSoratRiz
                 qury = qury & " update SoratAglam1 set code_s=(select count(code_s)+1 from SoratAglam1 as a  where code_s  <SoratAglam1.code_s and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
 
                 Dim comand As New SqlCommand
+                Dim tr As SqlTransaction = Nothing
                 comand.Connection = ClsFunction.setcon()
                 comand.CommandText = qury
                 comand.CommandType = CommandType.Text
                 Try
+                    tr = comand.Connection.BeginTransaction()
+                    comand.Transaction = tr
                     comand.ExecuteNonQuery()
+                    tr.Commit()
                 Catch ex As Exception
+                    If tr IsNot Nothing Then
+                        Try
+                            tr.Rollback()
+                        Catch
+                        End Try
+                    End If
                     Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
                 End Try
             End If
@@ -371,12 +391,22 @@ Public Class Form_shomaregozari_asnadSoratRiz
             comand.CommandTimeout = 100000
             comand.CommandType = CommandType.Text
             comand.CommandText = qury
+            ' Both phases run in one transaction, so a failure in either leaves every number as
+            ' it was.
+            Dim tr As SqlTransaction = Nothing
             Try
+                tr = comand.Connection.BeginTransaction()
+                comand.Transaction = tr
                 comand.ExecuteNonQuery()
             Catch ex As Exception
+                If tr IsNot Nothing Then
+                    Try
+                        tr.Rollback()
+                    Catch
+                    End Try
+                End If
                 Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
-                ' If phase one fails, phase two is skipped. Ranking partly moved numbers would mix
-                ' old and new values.
+                ' If phase one fails, phase two is skipped and phase one is rolled back.
                 Exit Sub
             End Try
 
@@ -400,8 +430,16 @@ Public Class Form_shomaregozari_asnadSoratRiz
             comand2.CommandTimeout = 100000
             comand2.CommandType = CommandType.Text
             Try
+                comand2.Transaction = tr
                 comand2.ExecuteNonQuery()
+                tr.Commit()
             Catch ex As Exception
+                If tr IsNot Nothing Then
+                    Try
+                        tr.Rollback()
+                    Catch
+                    End Try
+                End If
                 Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
             End Try
 
