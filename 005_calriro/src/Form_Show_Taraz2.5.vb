@@ -59,6 +59,9 @@ Partial Public Class Form_Show_Taraz2
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             ' ShowDialog blocks until the viewer closes, so any later visible branch waits for it.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
 
         End If
@@ -114,6 +117,9 @@ Partial Public Class Form_Show_Taraz2
             rpt.SetParameterValue("sal", ClsFunction.salmali())
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
 
         End If
@@ -187,6 +193,9 @@ Partial Public Class Form_Show_Taraz2
                     rpt.SetParameterValue("sal", ClsFunction.salmali())
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    rpt.Close()
+                    rpt.Dispose()
 
 
                 End If
@@ -246,6 +255,9 @@ Partial Public Class Form_Show_Taraz2
                     rpt.SetParameterValue("sal", ClsFunction.salmali())
                     Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    rpt.Close()
+                    rpt.Dispose()
 
 
                 End If
@@ -300,6 +312,9 @@ Partial Public Class Form_Show_Taraz2
             rpt.SetParameterValue("sal", ClsFunction.salmali())
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
         End If
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''taraz vabaste''''''''''''''''''''''''''''''
         If Form_Taraze_Vabaste11.Visible = True Then
@@ -371,6 +386,9 @@ Partial Public Class Form_Show_Taraz2
             rpt.SetParameterValue("sal", ClsFunction.salmali())
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
         End If
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''taraz vabaste hesab''''''''''''''''''
@@ -424,6 +442,9 @@ Partial Public Class Form_Show_Taraz2
             ' before it is shown.
             Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rpt.Close()
+            rpt.Dispose()
 
 
         End If

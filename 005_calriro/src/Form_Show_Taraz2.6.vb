@@ -74,6 +74,9 @@ Partial Public Class Form_Show_Taraz2
             ' ShowDialog blocks until the viewer closes, so a later branch does not start until
             ' the current report is dismissed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
         ' Same steps as the general-ledger branch, with the subsidiary screen's controls and
         ' title.
@@ -114,6 +117,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
         ' The detail screen prints one of two variants chosen by ComboBox1. Index 0 and index 1
@@ -156,6 +162,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
         If Form_Taraze_Tafzili.Visible = True And Form_Taraze_Tafzili.ComboBox1.SelectedIndex = 1 Then
@@ -200,6 +209,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
         If Form_Taraze_Jame.Visible = True Then
@@ -249,6 +261,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
         ' Tag "0" selects the related-account title. Any other Tag value selects the cost-centre
@@ -303,6 +318,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
         ' On this screen TextBox9 and TextBox11 hold group codes, not amounts. Amount bounds come
@@ -372,6 +390,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = sss
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            sss.Close()
+            sss.Dispose()
         End If
 
     End Sub

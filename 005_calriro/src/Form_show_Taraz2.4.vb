@@ -134,6 +134,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
         End If
 
@@ -204,6 +207,9 @@ Partial Public Class Form_Show_Taraz2
                 rep.SetParameterValue("sal", ClsFunction.salmali())
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rep.Close()
+                rep.Dispose()
             End If
             ' This is identical to the index 0 branch apart from the title, so a change to one
             ' branch must be copied to the other.
@@ -269,6 +275,9 @@ Partial Public Class Form_Show_Taraz2
                 rep.SetParameterValue("sal", ClsFunction.salmali())
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rep.Close()
+                rep.Dispose()
             End If
 
         End If
@@ -354,6 +363,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
         End If
 
@@ -406,6 +418,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
         End If
 
@@ -459,6 +474,9 @@ Partial Public Class Form_Show_Taraz2
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
         End If
 
