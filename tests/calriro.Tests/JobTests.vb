@@ -239,6 +239,26 @@ Public Class JobTests
         Assert.True(got = "900:200 901:100", got & " / " & String.Join(" / ", seen))
     End Sub
 
+    ' An item-list line (SoratAglam2) booked in a voucher keeps pointing at it when the vouchers
+    ' are numbered by date from a start number.
+    <Fact>
+    Public Sub ItemListLineFollowsItsVoucherWhenNumberedByDate()
+        Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'; delete from SoratAglam2 where salmali=@y and code_ssanad>=900 and code_dy='0'", args:={"@y", Year})
+        SeedVoucher(910, 200)
+        SeedVoucher(905, 100)
+        Exec("update sanad1 set date_s='1403/03/01' where salmali=@y and code_s=905 and code_dy='0'", args:={"@y", Year})
+        Exec("insert into SoratAglam2 (salmali,code_s,r,code_ssanad,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,1,905,'0','0','0','0','0')", args:={"@y", Year})
+        Dim f As Form = DefaultForm("Form_shomaregozari_asnad1")
+        Ctl(Of Control)(f, "TextBox1").Text = "900"
+        Dim wait As Form = DefaultForm("SplashScreen1")
+        SetMember(wait, "noe", 14)
+        Dim seen = AnsweringYes(Sub() wait.ShowDialog())
+        Dim rows = Query("select code_ssanad from SoratAglam2 where salmali=@y and code_ssanad>=900 and code_dy='0'", args:={"@y", Year})
+        Exec("delete from sanad1 where salmali=@y and code_s>=900 and code_dy='0'; delete from sanad2 where salmali=@y and code_s>=900 and code_dy='0'; delete from SoratAglam2 where salmali=@y and code_ssanad>=900 and code_dy='0'", args:={"@y", Year})
+        Dim got = String.Join(" ", rows.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+        Assert.True(got = "901", got & " / " & String.Join(" / ", seen))
+    End Sub
+
     ' Lines typed into the voucher window are saved (sabt2), and Save (sabt) writes the header and posts it.
     <Fact>
     Public Sub VoucherLinesAreSavedAndTheVoucherPosted()
