@@ -85,7 +85,9 @@ Partial Public Class Form_sanad_ha1Del
                 Try
                     sqlda.Fill(reportDocument.Tables("sanad_kol"))
 
-                Catch
+                Catch exFill As Exception
+                    Pmsgbox.ShowMessage(1, exFill.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
 
 
                 End Try
@@ -184,7 +186,9 @@ Partial Public Class Form_sanad_ha1Del
                 Try
                     sqlda.Fill(reportDocument.Tables("sanad_kol"))
 
-                Catch
+                Catch exFill As Exception
+                    Pmsgbox.ShowMessage(1, exFill.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
 
 
                 End Try
