@@ -238,7 +238,7 @@ Partial Public Class Form_sanad_ha1Del
                         ' Placeholder row so the Rows(0) reads below still work when a row has no
                         ' cheque details. The payee name then comes out empty.
                         If dt4HK.Rows.Count < 1 Then
-                            dt4HK.Rows.Add(New Object() {"", 0, ""})
+                            dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
                             blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
@@ -307,7 +307,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         dt4HK = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString()) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If dt4HK.Rows.Count < 1 Then
-                            dt4HK.Rows.Add(New Object() {"", 0, ""})
+                            dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
                             blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())

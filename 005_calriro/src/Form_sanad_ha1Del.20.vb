@@ -139,7 +139,7 @@ Partial Public Class Form_sanad_ha1Del
                         ' A placeholder row is added so the Rows(0) reads below still work when
                         ' the row has no cheque record. The payee name then comes out empty.
                         If name_chek_k.Rows.Count < 1 Then
-                            name_chek_k.Rows.Add("", 0, "")
+                            name_chek_k.Rows.Add("", DBNull.Value, "")
                         End If
 
                         msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
@@ -168,7 +168,7 @@ Partial Public Class Form_sanad_ha1Del
                         name_chek_k = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
                         If name_chek_k.Rows.Count < 1 Then
-                            name_chek_k.Rows.Add("", 0, "")
+                            name_chek_k.Rows.Add("", DBNull.Value, "")
                         End If
 
 

@@ -105,7 +105,7 @@ Partial Public Class Form_sanad_ha1Del
                         dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(ii).Cells(17).Value.ToString) &
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         If dt_darvagh.Rows.Count < 1 Then
-                            dt_darvagh.Rows.Add("", 0, "")
+                            dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
                         ' x counts matched rows, and each count owns one slot: 1 fills the
@@ -194,7 +194,7 @@ Partial Public Class Form_sanad_ha1Del
                         dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(ii).Cells(17).Value.ToString) &
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         If dt_darvagh.Rows.Count < 1 Then
-                            dt_darvagh.Rows.Add("", 0, "")
+                            dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
                         If x = 1 Then
@@ -281,10 +281,10 @@ Partial Public Class Form_sanad_ha1Del
                         dt_darvagh = objDbfunctions.FunQry("SELECT  vagh name_m ,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(ii).Cells(17).Value.ToString) &
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         ' When no moshakashat_chek_k record exists, a placeholder row keeps the
-                        ' Rows(0) reads below working. Its telephone 0 is not empty text, so the
-                        ' address becomes " - تلفن : 0" and the name stays empty.
+                        ' Rows(0) reads below working. Its telephone is empty, so the address
+                        ' stays blank and the name stays empty.
                         If dt_darvagh.Rows.Count < 1 Then
-                            dt_darvagh.Rows.Add("", 0, "")
+                            dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
                         If x = 1 Then
@@ -363,7 +363,7 @@ Partial Public Class Form_sanad_ha1Del
                              " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                         ' Same placeholder row as in the unticked branch.
                         If dt_darvagh.Rows.Count < 1 Then
-                            dt_darvagh.Rows.Add("", 0, "")
+                            dt_darvagh.Rows.Add("", DBNull.Value, "")
                         End If
 
                         If x = 1 Then

@@ -109,10 +109,10 @@ Partial Public Class Form_sanad_ha1a
                         ' number.
                         Dt = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i9).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt.Rows.Count < 1 Then
-                            ' Adds a placeholder row with empty name, phone 0 and empty address,
+                            ' Adds a placeholder row with empty name, phone and address,
                             ' so the Dt.Rows(0) reads below do not fail when the row has no payee
                             ' record.
-                            Dt.Rows.Add("", 0, "")
+                            Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
                             ' Val drops leading zeros and anything after the number. A cell
@@ -194,7 +194,7 @@ Partial Public Class Form_sanad_ha1a
 
                         Dt = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i9).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt.Rows.Count < 1 Then
-                            Dt.Rows.Add("", 0, "")
+                            Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
                             shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
@@ -282,7 +282,7 @@ bb:
 
                         Dt = objDbfunctions.FunQry("SELECT  vagh name_m ,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i9).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt.Rows.Count < 1 Then
-                            Dt.Rows.Add("", 0, "")
+                            Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
                             shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
@@ -355,7 +355,7 @@ bb:
 
                         Dt = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i9).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                         If Dt.Rows.Count < 1 Then
-                            Dt.Rows.Add("", 0, "")
+                            Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
                             shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
