@@ -786,6 +786,9 @@ Partial Public Class Form_sanad_ha1Del
                 Else
                     Form_gozaresh.ShowDialog()
                 End If
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rpt.Close()
+                rpt.Dispose()
 
             End If
 

@@ -1023,6 +1023,9 @@ Partial Public Class Form_sanad_ha1Del
                     ' ShowDialog is modal, so the method returns only after the preview is closed.
                     Form_gozaresh.ShowDialog()
                 End If
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                crp.Close()
+                crp.Dispose()
 
             End If
 

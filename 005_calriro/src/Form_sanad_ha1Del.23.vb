@@ -836,6 +836,9 @@ Partial Public Class Form_sanad_ha1Del
                 Else
                     Form_gozaresh.ShowDialog()
                 End If
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rp.Close()
+                rp.Dispose()
             End If
         End If
 

@@ -492,6 +492,9 @@ Partial Public Class Form_sanad_ha1a
 
                 Else
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    repr.Close()
+                    repr.Dispose()
                 End If
             End If
         End If

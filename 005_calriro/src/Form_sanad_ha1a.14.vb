@@ -944,6 +944,9 @@ b1:
                     rpt.Dispose()
                 Else
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    rpt.Close()
+                    rpt.Dispose()
 
                 End If
 
