@@ -84,9 +84,12 @@ Partial Public Class Form_sanad_ha1Del
                             End If
                         End If
                         ' Payee name, phone and address come from the cheque-details row whose r
-                        ' equals column 17, for this document number. This pass reads Rows(0) with
-                        ' no placeholder, so each row it takes is expected to have a details row.
+                        ' equals column 17, for this document number. When there is no details row,
+                        ' a placeholder keeps the Rows(0) reads below working.
                         dt4HK = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString()) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt4HK.Rows.Count < 1 Then
+                            dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
+                        End If
                         If K = 1 Then
                             ' Val yields a number that is stored into a String, so an empty cheque
                             ' cell becomes "0". Those values are blanked at 561 before they reach
@@ -161,6 +164,9 @@ Partial Public Class Form_sanad_ha1Del
                             End If
                         End If
                         dt4HK = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & set_data.id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString()) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt4HK.Rows.Count < 1 Then
+                            dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
+                        End If
                         If K = 1 Then
                             blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())

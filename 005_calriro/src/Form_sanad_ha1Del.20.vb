@@ -70,14 +70,17 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         name_chek_k = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If name_chek_k.Rows.Count < 1 Then
+                            name_chek_k.Rows.Add("", DBNull.Value, "")
+                        End If
 
                         ' Cell 6 becomes the cheque number shown in the statement and in
                         ' ShomareChek.
                         msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
-                        ' This pass reads Rows(0) directly, so a qualifying row needs a matching
-                        ' moshakashat_chek_k record for its r and document number.
+                        ' With no moshakashat_chek_k record for its r and document number, the
+                        ' placeholder row added above leaves the name and address empty.
                         If Trim(name_chek_k.Rows(0)(1).ToString) = "" Then
                             ' The phone part is appended only when Telephone is not empty.
                             Adres = Trim(name_chek_k.Rows(0)(2).ToString)
@@ -102,6 +105,9 @@ Partial Public Class Form_sanad_ha1Del
 
 
                         name_chek_k = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If name_chek_k.Rows.Count < 1 Then
+                            name_chek_k.Rows.Add("", DBNull.Value, "")
+                        End If
 
                         msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)

@@ -120,6 +120,9 @@ Partial Public Class Form_sanad_ha1Del
                         ' read by position: 0 is the name, 1 the phone and 2 the address.
                         DtSerch = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(C).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & _
                                           " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If DtSerch.Rows.Count < 1 Then
+                            DtSerch.Rows.Add(New Object() {"", DBNull.Value, ""})
+                        End If
                         If t2 = 1 Then
 
                             NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
@@ -197,6 +200,9 @@ Partial Public Class Form_sanad_ha1Del
 
                         DtSerch = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(C).Cells(17).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & _
                           " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If DtSerch.Rows.Count < 1 Then
+                            DtSerch.Rows.Add(New Object() {"", DBNull.Value, ""})
+                        End If
 
 
                         If t2 = 1 Then

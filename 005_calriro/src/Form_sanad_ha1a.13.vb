@@ -48,6 +48,9 @@ Partial Public Class Form_sanad_ha1a
 
                         End If
                         dt3 = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt3.Rows.Count < 1 Then
+                            dt3.Rows.Add("", DBNull.Value, "")
+                        End If
 
 
                         If CodTaf = 1 Then
@@ -102,6 +105,9 @@ Partial Public Class Form_sanad_ha1a
 
                         End If
                         dt3 = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(i).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+                        If dt3.Rows.Count < 1 Then
+                            dt3.Rows.Add("", DBNull.Value, "")
+                        End If
                         If CodTaf = 1 Then
                             ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
