@@ -91,10 +91,9 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            ' Val yields a number that is stored into a String, so an empty cheque
-                            ' cell becomes "0". Those values are blanked at 561 before they reach
-                            ' the report.
-                            blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            ' The cheque number is kept as text, leading zeros included. An empty
+                            ' cell gives "", and a "0" is blanked before it reaches the report.
+                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             ' With a blank phone only the address is kept. Otherwise the address
                             ' is followed by the phone label " - تلفن : " and the number.
@@ -106,7 +105,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -116,7 +115,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -126,7 +125,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -168,7 +167,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -178,7 +177,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -188,7 +187,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -198,7 +197,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -247,7 +246,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -257,7 +256,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -267,7 +266,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -277,7 +276,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -316,7 +315,7 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK.Rows.Add(New Object() {"", DBNull.Value, ""})
                         End If
                         If K = 1 Then
-                            blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres5 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -326,7 +325,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh5 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 2 Then
-                            blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres4 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -336,7 +335,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh4 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 3 Then
-                            blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres3 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -346,7 +345,7 @@ Partial Public Class Form_sanad_ha1Del
                             sh3 = Trim(dt4HK.Rows(0).Item(0).ToString())
                         End If
                         If K = 4 Then
-                            blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                            blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                             v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                             If Trim(dt4HK.Rows(0).Item(1).ToString()) = "" Then
                                 adres2 = Trim(dt4HK.Rows(0).Item(2).ToString())
@@ -380,22 +379,22 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString()) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString()) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString()) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString()) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString()) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString()) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString()) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             K = K + 1
                             If K = 1 Then
-                                blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh5 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 2 Then
-                                blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh4 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 3 Then
-                                blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh3 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 4 Then
-                                blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh2 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
@@ -411,22 +410,22 @@ Partial Public Class Form_sanad_ha1Del
                             dt4HK = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString()) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString()) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString()) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString()) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString()) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString()) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString()) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             K = K + 1
                             If K = 1 Then
-                                blab = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 r = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh5 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 2 Then
-                                blab2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab2 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 t = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh4 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 3 Then
-                                blab3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab3 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 u = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh3 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
                             If K = 4 Then
-                                blab4 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString())
+                                blab4 = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString())
                                 v = Val(DataGridView1.Rows(i).Cells(5).Value.ToString())
                                 sh2 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString())
                             End If
@@ -633,7 +632,7 @@ Partial Public Class Form_sanad_ha1Del
                 rpt.SetParameterValue("MabHorofi3", blab55)
                 rpt.SetParameterValue("MabHorofi4", blab66)
                 rpt.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
-                ' Cheque numbers that arrived as "0" from Val print blank.
+                ' Cheque numbers of "0" print blank.
                 If blab = "0" Then blab = ""
                 If blab2 = "0" Then blab2 = ""
                 If blab3 = "0" Then blab3 = ""

@@ -46,7 +46,7 @@ Partial Public Class Form_sanad_ha1Del
         Dim name_chek_k As New DataTable
         Dim darvagh1 As String = ""
         Dim MablaghSanad As Decimal
-        Dim msanad As Decimal
+        Dim msanad As String = ""
 
         If DataGridView1.Rows.Count > 0 Then
             For i = 0 To DataGridView1.Rows.Count - 1
@@ -76,7 +76,7 @@ Partial Public Class Form_sanad_ha1Del
 
                         ' Cell 6 becomes the cheque number shown in the statement and in
                         ' ShomareChek.
-                        msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
                         ' With no moshakashat_chek_k record for its r and document number, the
@@ -109,7 +109,7 @@ Partial Public Class Form_sanad_ha1Del
                             name_chek_k.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
                         If Trim(name_chek_k.Rows(0)(1).ToString) = "" Then
@@ -148,7 +148,7 @@ Partial Public Class Form_sanad_ha1Del
                             name_chek_k.Rows.Add("", DBNull.Value, "")
                         End If
 
-                        msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
                         If Trim(name_chek_k.Rows(0)(1).ToString) = "" Then
@@ -178,7 +178,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
 
 
-                        msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
 
                         If Trim(name_chek_k.Rows(0)(1).ToString) = "" Then
@@ -210,7 +210,7 @@ Partial Public Class Form_sanad_ha1Del
                             name_chek_k = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
 
-                            msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                            msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
                             ' The payee text here comes from grid cell 3, because there is no
                             ' cheque record to read it from.
@@ -226,7 +226,7 @@ Partial Public Class Form_sanad_ha1Del
                             name_chek_k = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
 
-                            msanad = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                            msanad = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             MablaghSanad += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
                             darvagh1 = Trim(DataGridView1.Rows(i).Cells(3).Value.ToString)
 

@@ -17,7 +17,7 @@ Partial Public Class Form_sanad_ha1Del
         Dim sum_bed As Decimal
         Dim i As Integer
         Dim IMADRS As Boolean
-        Dim ShomareChek As Decimal
+        Dim ShomareChek As String = ""
 
         ' Unposted documents are refused before any lookup.
         If CheckBox2.Checked = False Then
@@ -58,7 +58,7 @@ Partial Public Class Form_sanad_ha1Del
                         If dt_VaghForAdres.Rows.Count < 1 Then
                             dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                         End If
-                        ShomareChek = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         ' sum_bed is added to at most once per call. Every search loop exits on
                         ' its first match, the second pass needs dt_VaghForAdres to still be
                         ' empty, and the petty-cash pass runs only while IMADRS is False. The
@@ -88,7 +88,7 @@ Partial Public Class Form_sanad_ha1Del
                         If dt_VaghForAdres.Rows.Count < 1 Then
                             dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                         End If
-                        ShomareChek = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
+                        ShomareChek = Trim(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
                         If Trim(dt_VaghForAdres.Rows(0)(1).ToString) = "" Then
                             adress = Trim(dt_VaghForAdres.Rows(0)(2).ToString)
@@ -121,7 +121,7 @@ Partial Public Class Form_sanad_ha1Del
                     If dt_VaghForAdres.Rows.Count < 1 Then
                         dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                     End If
-                    ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
+                    ShomareChek = Trim(DataGridView1.Rows(index).Cells(6).Value.ToString)
                     sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
                     If Trim(dt_VaghForAdres.Rows(0)(1).ToString) = "" Then
                         adress = Trim(dt_VaghForAdres.Rows(0)(2).ToString)
@@ -143,7 +143,7 @@ Partial Public Class Form_sanad_ha1Del
                     If dt_VaghForAdres.Rows.Count < 1 Then
                         dt_VaghForAdres.Rows.Add("", DBNull.Value, "")
                     End If
-                    ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
+                    ShomareChek = Trim(DataGridView1.Rows(index).Cells(6).Value.ToString)
                     sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
                     If Trim(dt_VaghForAdres.Rows(0)(1).ToString) = "" Then
                         adress = Trim(dt_VaghForAdres.Rows(0)(2).ToString)
@@ -169,7 +169,7 @@ Partial Public Class Form_sanad_ha1Del
                         ' comes from grid cell 3, and IMADRS stays False.
                         If TestTankhah(index) Then
                             dt_VaghForAdres = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(index).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(index).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(index).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(index).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(index).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(index).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(index).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
-                            ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
+                            ShomareChek = Trim(DataGridView1.Rows(index).Cells(6).Value.ToString)
                             sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
                             esm_m = Trim(DataGridView1.Rows(index).Cells(3).Value.ToString)
                             IMADRS = False
@@ -178,7 +178,7 @@ Partial Public Class Form_sanad_ha1Del
                     ElseIf TaidChekKol = 1 Then
                         If DataGridView1.Rows(index).Cells(18).Value = True And TestTankhah(index) Then
                             dt_VaghForAdres = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(index).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(index).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(index).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(index).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(index).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(index).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(index).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", ClsFunction.DataType.DataTable)
-                            ShomareChek = Val(DataGridView1.Rows(index).Cells(6).Value.ToString)
+                            ShomareChek = Trim(DataGridView1.Rows(index).Cells(6).Value.ToString)
                             sum_bed = Convert.ToDouble(sum_bed) + Val(DataGridView1.Rows(index).Cells(5).Value.ToString)
                             esm_m = Trim(DataGridView1.Rows(index).Cells(3).Value.ToString)
                             IMADRS = False

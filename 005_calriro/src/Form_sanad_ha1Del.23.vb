@@ -37,8 +37,8 @@ Partial Public Class Form_sanad_ha1Del
         ' positive or nothing is printed.
         Dim Adresjm, Adres1, Adres2 As Decimal
 
-        ' The cheque numbers are Strings, but they are filled from Val, which returns a Double. So
-        ' a missing cheque number arrives as the text "0", and the code blanks it before printing.
+        ' The cheque numbers are Strings, kept as the cell's text. A cheque number of "0" is
+        ' blanked before printing.
         Dim NumberChek1a, NumberChek2a, NumberChek3a, ShomH1, ShomH2, ShomH3 As String
 
         Dim SanadH1 As DataTable
@@ -125,7 +125,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 1 Then
 
-                            NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             ' The phone is appended only when it is not blank. For example,
                             ' address "A" with phone "123" gives "A - تلفن : 123".
@@ -139,7 +139,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 2 Then
 
-                            NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab2 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -151,7 +151,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 3 Then
 
-                            NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab3 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -207,7 +207,7 @@ Partial Public Class Form_sanad_ha1Del
 
                         If t2 = 1 Then
 
-                            NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab = Trim(DtSerch.Rows(0)(2).ToString)
@@ -219,7 +219,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 2 Then
 
-                            NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab2 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -231,7 +231,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 3 Then
 
-                            NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab3 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -292,7 +292,7 @@ Partial Public Class Form_sanad_ha1Del
                         ' Slot filling here is identical to the first pass, so a later match in
                         ' this pass replaces an earlier one in the same slot.
                         If t2 = 1 Then
-                            NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab = Trim(DtSerch.Rows(0)(2).ToString)
@@ -304,7 +304,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 2 Then
 
-                            NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab2 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -315,7 +315,7 @@ Partial Public Class Form_sanad_ha1Del
                             Nametarafhesab2 = Trim(DtSerch.Rows(0)(0).ToString)
                         End If
                         If t2 = 3 Then
-                            NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab3 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -366,7 +366,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 1 Then
 
-                            NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab = Trim(DtSerch.Rows(0)(2).ToString)
@@ -378,7 +378,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 2 Then
 
-                            NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab2 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -390,7 +390,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                         If t2 = 3 Then
 
-                            NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                            NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                             Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
                             If Trim(DtSerch.Rows(0)(1).ToString) = "" Then
                                 Adrestarafhesab3 = Trim(DtSerch.Rows(0)(2).ToString)
@@ -435,20 +435,20 @@ Partial Public Class Form_sanad_ha1Del
 
                             t2 = t2 + 1
                             If t2 = 1 Then
-                                NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab1 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
 
                             End If
                             If t2 = 2 Then
-                                NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab2 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
                             End If
                             If t2 = 3 Then
-                                NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab3 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
@@ -475,20 +475,20 @@ Partial Public Class Form_sanad_ha1Del
 
                             t2 = t2 + 1
                             If t2 = 1 Then
-                                NumberChek1a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek1a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adresjm = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab1 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
 
                             End If
                             If t2 = 2 Then
-                                NumberChek2a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek2a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adres1 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab2 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
                             End If
                             If t2 = 3 Then
-                                NumberChek3a = Val(DataGridView1.Rows(C).Cells(6).Value.ToString)
+                                NumberChek3a = Trim(DataGridView1.Rows(C).Cells(6).Value.ToString)
                                 Adres2 = Val(DataGridView1.Rows(C).Cells(5).Value.ToString)
 
                                 Nametarafhesab3 = Trim(DataGridView1.Rows(C).Cells(3).Value.ToString)
@@ -670,9 +670,7 @@ Partial Public Class Form_sanad_ha1Del
                 rp.SetParameterValue("MabHorofi3", Adresjm3)
                 rp.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
 
-                ' Val gives 0 for an empty or non-numeric cell, so "0" here means there is no
-                ' cheque number, and the voucher prints a blank. Val also drops leading zeros:
-                ' "00123" prints as "123".
+                ' A cheque number of "0" means there is none, and the voucher prints a blank.
                 If NumberChek1a = "0" Then
                     NumberChek1a = ""
                 End If

@@ -42,7 +42,7 @@ Partial Public Class Form_sanad_ha1a
         Dim dt10r As New DataTable
         Dim shBanksh As String = ""
         Dim TedadRadif As Decimal
-        Dim p As Decimal
+        Dim p As String = ""
         Dim dsS As DataSetSanad
         Dim ee2, ee3, ee4, ee5, sherh2 As String
         Dim t1, t2, t3, t1m, t2m, t3m As Double
@@ -68,9 +68,8 @@ Partial Public Class Form_sanad_ha1a
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)
                         dt10r = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(h).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
-                        ' Column 7 is the cheque number. Val keeps only its leading numeric part,
-                        ' so the number is printed as a numeric value.
-                        p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                        ' Column 7 is the cheque number, kept as text with any leading zeros.
+                        p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         ' Exit For follows, so TedadRadif ends up as the credit amount of this
                         ' single row, not a total over the document.
@@ -95,7 +94,7 @@ Partial Public Class Form_sanad_ha1a
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)
                         dt10r = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(h).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
-                        p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                        p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
 
@@ -128,7 +127,7 @@ Partial Public Class Form_sanad_ha1a
                         ' petty-cash or prepayment line has no cheque details. Its phone value
                         ' is empty, so the address text is used without the phone label.
                         If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
-                        p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                        p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
                         If Trim(dt10r.Rows(0).Item(1).ToString) = "" Then
@@ -148,7 +147,7 @@ Partial Public Class Form_sanad_ha1a
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)
                         dt10r = objDbfunctions.FunQry("SELECT  vagh name_m,Telephone,Adres from moshakashat_chek_k where salmali=" & id_salmali & " and r=" & Val(DataGridView1.Rows(h).Cells(18).Value.ToString) & " and code_s=" & Val(TextBox1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         If dt10r.Rows.Count < 1 Then dt10r.Rows.Add(New Object() {"", DBNull.Value, ""})
-                        p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                        p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                         TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
                         If Trim(dt10r.Rows(0).Item(1).ToString) = "" Then
@@ -182,7 +181,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
                         If TestTankhah(h) = True Then
                             dt10r = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(h).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(h).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(h).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(h).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(h).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(h).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(h).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
-                            p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                            p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                             TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
                             shBanksh = Trim(DataGridView1.Rows(h).Cells(4).Value.ToString)
@@ -192,7 +191,7 @@ Partial Public Class Form_sanad_ha1a
                     ElseIf k = 1 Then
                         If DataGridView1.Rows(h).Cells(19).Value = True And TestTankhah(h) = True Then
                             dt10r = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(h).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(h).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(h).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(h).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(h).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(h).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(h).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
-                            p = Val(DataGridView1.Rows(h).Cells(7).Value.ToString)
+                            p = Trim(DataGridView1.Rows(h).Cells(7).Value.ToString)
 
                             TedadRadif += Val(DataGridView1.Rows(h).Cells(6).Value.ToString)
                             shBanksh = Trim(DataGridView1.Rows(h).Cells(4).Value.ToString)

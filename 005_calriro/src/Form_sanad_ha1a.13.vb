@@ -54,7 +54,7 @@ Partial Public Class Form_sanad_ha1a
 
 
                         If CodTaf = 1 Then
-                            ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v1 = Trim(dt3.Rows(0)(2).ToString)
@@ -65,7 +65,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
 
                         If CodTaf = 2 Then
-                            ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v2 = Trim(dt3.Rows(0)(2).ToString)
@@ -76,7 +76,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
 
                         If CodTaf = 3 Then
-                            ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v3 = Trim(dt3.Rows(0)(2).ToString)
@@ -109,7 +109,7 @@ Partial Public Class Form_sanad_ha1a
                             dt3.Rows.Add("", DBNull.Value, "")
                         End If
                         If CodTaf = 1 Then
-                            ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v1 = Trim(dt3.Rows(0)(2).ToString)
@@ -119,7 +119,7 @@ Partial Public Class Form_sanad_ha1a
                             Darvagh = Trim(dt3.Rows(0)(0).ToString)
                         End If
                         If CodTaf = 2 Then
-                            ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v2 = Trim(dt3.Rows(0)(2).ToString)
@@ -129,7 +129,7 @@ Partial Public Class Form_sanad_ha1a
                             Darvagh2 = Trim(dt3.Rows(0)(0).ToString)
                         End If
                         If CodTaf = 3 Then
-                            ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                            ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                             mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                             If Trim(dt3.Rows(0)(1).ToString) = "" Then
                                 v3 = Trim(dt3.Rows(0)(2).ToString)
@@ -171,7 +171,7 @@ Partial Public Class Form_sanad_ha1a
 
                     End If
                     If CodTaf = 1 Then
-                        ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v1 = Trim(dt3.Rows(0)(2).ToString)
@@ -182,7 +182,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
 
                     If CodTaf = 2 Then
-                        ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v2 = Trim(dt3.Rows(0)(2).ToString)
@@ -193,7 +193,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
 
                     If CodTaf = 3 Then
-                        ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v3 = Trim(dt3.Rows(0)(2).ToString)
@@ -232,7 +232,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
 
                     If CodTaf = 1 Then
-                        ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v1 = Trim(dt3.Rows(0)(2).ToString)
@@ -242,7 +242,7 @@ Partial Public Class Form_sanad_ha1a
                         Darvagh = Trim(dt3.Rows(0)(0).ToString)
                     End If
                     If CodTaf = 2 Then
-                        ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v2 = Trim(dt3.Rows(0)(2).ToString)
@@ -252,7 +252,7 @@ Partial Public Class Form_sanad_ha1a
                         Darvagh2 = Trim(dt3.Rows(0)(0).ToString)
                     End If
                     If CodTaf = 3 Then
-                        ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                        ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                         mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                         If Trim(dt3.Rows(0)(1).ToString) = "" Then
                             v3 = Trim(dt3.Rows(0)(2).ToString)
@@ -280,20 +280,20 @@ Partial Public Class Form_sanad_ha1a
                                                       "  and code_t=" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                             CodTaf += 1
                             If CodTaf = 1 Then
-                                ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
                             End If
 
                             If CodTaf = 2 Then
-                                ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh2 = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
 
                             End If
 
                             If CodTaf = 3 Then
-                                ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh3 = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
                             End If
@@ -308,20 +308,20 @@ Partial Public Class Form_sanad_ha1a
                                                       "  and code_t=" & Val(DataGridView1.Rows(i).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
                             CodTaf += 1
                             If CodTaf = 1 Then
-                                ShomareChek = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag1 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
                             End If
 
                             If CodTaf = 2 Then
-                                ShomareChek2 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek2 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag2 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh2 = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
 
                             End If
 
                             If CodTaf = 3 Then
-                                ShomareChek3 = Val(DataGridView1.Rows(i).Cells(7).Value.ToString)
+                                ShomareChek3 = Trim(DataGridView1.Rows(i).Cells(7).Value.ToString)
                                 mablag3 = Val(DataGridView1.Rows(i).Cells(6).Value.ToString)
                                 Darvagh3 = Trim(DataGridView1.Rows(i).Cells(4).Value.ToString)
                             End If

@@ -115,10 +115,9 @@ Partial Public Class Form_sanad_ha1a
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
-                            ' Val drops leading zeros and anything after the number. A cell
-                            ' "00123" gives "123"; an empty cell gives "0", which is blanked
-                            ' before printing.
-                            shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            ' The cheque number is kept as text: a cell "00123" gives "00123",
+                            ' and an empty cell gives "".
+                            shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             ' With no phone only the address is used; otherwise the address is
@@ -131,7 +130,7 @@ Partial Public Class Form_sanad_ha1a
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
                         If aa = 2 Then
-                            shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -144,7 +143,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
 
                         If aa = 3 Then
-                            shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -197,7 +196,7 @@ Partial Public Class Form_sanad_ha1a
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
-                            shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -208,7 +207,7 @@ Partial Public Class Form_sanad_ha1a
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
                         If aa = 2 Then
-                            shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -221,7 +220,7 @@ Partial Public Class Form_sanad_ha1a
                         End If
 
                         If aa = 3 Then
-                            shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -285,7 +284,7 @@ bb:
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
-                            shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -296,7 +295,7 @@ bb:
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
                         If aa = 2 Then
-                            shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -309,7 +308,7 @@ bb:
                         End If
 
                         If aa = 3 Then
-                            shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -358,7 +357,7 @@ bb:
                             Dt.Rows.Add("", DBNull.Value, "")
                         End If
                         If aa = 1 Then
-                            shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -369,7 +368,7 @@ bb:
                             name_m = Trim(Dt.Rows(0)(0).ToString)
                         End If
                         If aa = 2 Then
-                            shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -382,7 +381,7 @@ bb:
                         End If
 
                         If aa = 3 Then
-                            shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                            shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                             jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
 
                             If Trim(Dt.Rows(0)(1).ToString) = "" Then
@@ -433,20 +432,20 @@ bb:
 
 
                             If aa = 1 Then
-                                shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 ' The name comes from grid column 4, not from a database lookup.
                                 name_m = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
                             If aa = 2 Then
-                                shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m2 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
                             If aa = 3 Then
-                                shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m3 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
@@ -475,19 +474,19 @@ bb:
 
 
                             If aa = 1 Then
-                                shomare_Chek = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_Chek = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
                             If aa = 2 Then
-                                shomare_Chek2 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_Chek2 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_1 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m2 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
 
                             If aa = 3 Then
-                                shomare_chek3 = Val(DataGridView1.Rows(i9).Cells(7).Value.ToString)
+                                shomare_chek3 = Trim(DataGridView1.Rows(i9).Cells(7).Value.ToString)
                                 jam2_2 = (Val(DataGridView1.Rows(i9).Cells(6).Value.ToString))
                                 name_m3 = Trim(DataGridView1.Rows(i9).Cells(4).Value.ToString)
                             End If
@@ -779,7 +778,7 @@ b1:
                 rpt.SetParameterValue("ChapDarvaghSanadHazine", ChapDarvaghSanadHazine)
 
 
-                ' Val turns an empty cheque cell into "0"; such numbers are printed as blank.
+                ' A cheque number of "0" is printed as blank.
                 If shomare_Chek = "0" Then shomare_Chek = ""
                 If shomare_Chek2 = "0" Then shomare_Chek2 = ""
                 If shomare_chek3 = "0" Then shomare_chek3 = ""
