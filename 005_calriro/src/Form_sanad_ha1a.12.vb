@@ -323,8 +323,9 @@ Partial Public Class Form_sanad_ha1a
 
 
                 ' Opens the shared connection if it is closed; this method does not close it
-                ' again. Open errors are ignored, and so are the Fill errors below, which leaves
-                ' the affected table empty in the report.
+                ' again. Open errors are ignored, and so are the header Fill errors below, which
+                ' leave the header empty in the report; a failure to load the voucher rows ends
+                ' the method with a message.
                 Try
                     If con.State = ConnectionState.Closed Then con.Open()
 
@@ -375,8 +376,11 @@ Partial Public Class Form_sanad_ha1a
                 Try
                     cmA.Fill(dsS.Tables("sanad_kol"))
 
-                Catch
-
+                Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    repr.Close()
+                    repr.Dispose()
+                    Exit Sub
                 End Try
                 repr.SetDataSource(dsS)
                 ' chap_samat is True only for the duration of rep_set.seting and is reset right
