@@ -603,11 +603,10 @@ Partial Public Class Form_sanad_ha1Del
 
             '==========body sanad==========
             If SW2T = True Then
-                ' dt4HK holds the result of the last lookup run above. In the cheque case that is
-                ' the payee of the last matched row; in the petty-cash case it is the account name
-                ' of the last petty-cash row. The amount in words and the cheque number here are
-                ' always slot 1's.
-                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(blab33) & " بموجب چک شماره " & blab & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                ' In the cheque case the payee, the amount in words and the cheque number are all
+                ' slot 1's. In the petty-cash case dt4HK holds the result of the last lookup run
+                ' above, the account name of the last petty-cash row.
+                blab11 = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(sh5) & " گواهی مینمایم مبلغ بحروف " & Trim(blab33) & " بموجب چک شماره " & blab & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
             Else
                 blab11 = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt4HK.Rows(0).Item(0).ToString()) & " گواهی مینمایم مبلغ بحروف " & Trim(blab33) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
             End If

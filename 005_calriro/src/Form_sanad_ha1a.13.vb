@@ -469,7 +469,7 @@ Partial Public Class Form_sanad_ha1a
 
 
             If fl2 = True Then
-                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(dt3.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(mablagh_hst11) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
+                tahod = Trim("  گواهی گیرنده وجه: اینجانب " & Trim(Darvagh) & " گواهی مینمایم مبلغ بحروف " & Trim(mablagh_hst11) & " بموجب چک شماره " & ShomareChek & " بابت کالا / خدمات مشروحه بالا دریافت نموده ام")
 
             Else
                 tahod = Trim("  گواهی تنخواه گردان : اینجانب " & Trim(dt3.Rows(0)(0).ToString) & " گواهی مینمایم مبلغ بحروف " & Trim(mablagh_hst11) & " بابت کالا / خدمات مشروحه بالا هزینه نموده ام")
