@@ -11,7 +11,7 @@ Partial Public Class Form_ChapChek1
     ''' Numbers longer than 15 characters return a fixed text instead of words.
     ''' </summary>
     Public Shared Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim Norm() As Double
         ReDim Norm(4)
         Dim strNumber As String

@@ -51,7 +51,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
     End Sub
     Function Adad(ByVal Number As Double) As String
 
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim Temp5(4) As Double
         Dim TEMP As String
         Dim F, I, L As Byte

@@ -77,7 +77,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
     End Sub
 
     Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim Category(4) As Double, NumStr As String
         Dim Length, i, MaxLength As Byte
         Dim Used As Boolean

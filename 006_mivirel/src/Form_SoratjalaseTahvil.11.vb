@@ -9,7 +9,7 @@ Partial Public Class Form_SoratjalaseTahvil
     ''' thousand, joined with " و ".
     ''' </summary>
     Public Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim Counter, A, B, ii, cc, jj As Byte
         Dim HundOneString As String
         Dim ThreeNum(4) As Double

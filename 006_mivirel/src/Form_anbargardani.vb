@@ -202,7 +202,7 @@ Partial Public Class Form_anbargardani
     ''' the "very large" text.
     ''' </summary>
     Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim I As Byte, D(4) As Double, B As Boolean
         ' Str puts a leading space before a positive number, so Trim is needed for Length to count
         ' digits only.

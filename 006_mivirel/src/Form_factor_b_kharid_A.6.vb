@@ -84,7 +84,7 @@ Partial Public Class Form_factor_b_kharid_A
     End Sub
 
     Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim GroupM(4) As Double
         Dim FinalString As String
         Dim ShowAnd As Boolean

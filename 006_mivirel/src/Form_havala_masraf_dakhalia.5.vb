@@ -108,7 +108,7 @@ Partial Public Class Form_havala_masraf_dakhalia
         End If
     End Sub
     Public Function Adad(ByVal Number As Double) As String
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
         Dim Loop1 As Byte, Length As Byte, Flag As Boolean
         Dim Alfa(4) As Double
         Dim strNum As String

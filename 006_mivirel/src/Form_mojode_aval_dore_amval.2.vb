@@ -139,7 +139,7 @@ Partial Public Class Form_mojode_aval_dore_amval
         Dim Ad(4) As Double
         Dim AdadDar15Ragham As String
 
-        If Number = 0 Then Adad = "صفر"
+        If Number = 0 Then Adad = "صفر" : Exit Function
 
         AdadDar15Ragham = Trim(Str(Number))
 
