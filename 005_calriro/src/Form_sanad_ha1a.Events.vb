@@ -127,14 +127,19 @@ Partial Public Class Form_sanad_ha1a
             Try
                 cm1.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                db_show()
+                Exit Sub
             End Try
-            Dim mh As New SqlCommand("insert into sanad2markazhazine select salmali, @code_s as code_s, @r as r, code_a, code_sh, code_b, code_da, code_dy, code_goroh, code_zirgoroh, mab, code_m1, code_m2, code_m3 from sanad2markazhazine" &
-                                     " where code_s=@src and salmali=@src_salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and r=@src_r", ClsFunction.setcon())
+            Dim mh As New SqlCommand("insert into sanad2markazhazine select salmali, @code_s as code_s, @r as r, code_a, code_sh, code_b, @code_da as code_da, @code_dy as code_dy, code_goroh, code_zirgoroh, mab, code_m1, code_m2, code_m3 from sanad2markazhazine" &
+                                     " where code_s=@src and salmali=@src_salmali and code_a=@code_a and code_sh=@code_sh and code_b=@code_b and code_da=@src_da and code_dy=@src_dy and r=@src_r", ClsFunction.setcon())
             AddSanadFilter(mh)
             mh.Parameters.AddWithValue("@code_s", Val(TextBox1.Text))
             mh.Parameters.AddWithValue("@r", maxr + i + 1)
             mh.Parameters.AddWithValue("@src", copy_code_s)
             mh.Parameters.AddWithValue("@src_salmali", copy_salmali)
+            mh.Parameters.AddWithValue("@src_da", copy_codeda)
+            mh.Parameters.AddWithValue("@src_dy", copy_codedy)
             mh.Parameters.AddWithValue("@src_r", Val(s("r").ToString))
             Try
                 mh.ExecuteNonQuery()
