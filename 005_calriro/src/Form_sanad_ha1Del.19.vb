@@ -371,7 +371,7 @@ Partial Public Class Form_sanad_ha1Del
                 K = 0
                 For i = 0 To DataGridView1.Rows.Count - 1
                     If tedad_Deh = 0 Then
-                        If TestTankhah(i) = True Then
+                        If TestTankhah(i) = True And Val(DataGridView1.Rows(i).Cells(5).Value.ToString()) > 0 Then
                             ' The account-name lookup goes into dt4HK, not dt5HK, and is read only
                             ' later. The certificate text at 544 uses the name of the last
                             ' petty-cash row looked up, and the gate at 400 needs that lookup to
@@ -406,7 +406,7 @@ Partial Public Class Form_sanad_ha1Del
                         End If
                     End If
                     If tedad_Deh = 1 Then
-                        If DataGridView1.Rows(i).Cells(18).Value = True And TestTankhah(i) = True Then
+                        If DataGridView1.Rows(i).Cells(18).Value = True And TestTankhah(i) = True And Val(DataGridView1.Rows(i).Cells(5).Value.ToString()) > 0 Then
                             dt4HK = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & set_data.id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString()) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString()) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString()) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString()) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString()) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString()) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString()) & "     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                             K = K + 1
                             If K = 1 Then

@@ -206,7 +206,7 @@ Partial Public Class Form_sanad_ha1Del
                     If CheckEtebari = 0 Then
 
 
-                        If TestTankhah(i) = True Then
+                        If TestTankhah(i) = True And Val(DataGridView1.Rows(i).Cells(5).Value.ToString) > 0 Then
                             name_chek_k = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
 
@@ -222,7 +222,7 @@ Partial Public Class Form_sanad_ha1Del
                             Exit For
                         End If
                     ElseIf CheckEtebari = 1 Then
-                        If DataGridView1.Rows(i).Cells(18).Value = True And TestTankhah(i) = True Then
+                        If DataGridView1.Rows(i).Cells(18).Value = True And TestTankhah(i) = True And Val(DataGridView1.Rows(i).Cells(5).Value.ToString) > 0 Then
                             name_chek_k = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(i).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(i).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(i).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(i).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(i).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(i).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(i).Cells(14).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
 
 
