@@ -286,6 +286,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
         '_____________________________________________________________________
@@ -300,6 +303,10 @@ Partial Public Class Form_sanad_ha1a
 
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             Dim dataset As New DataSetSanad
@@ -309,6 +316,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 adapter.Fill(dataset.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
             '______________________________________________
 
@@ -414,6 +425,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
 
@@ -451,6 +465,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
 
@@ -487,6 +504,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -518,6 +538,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -550,6 +573,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -630,6 +656,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -671,6 +700,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -709,6 +741,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -747,6 +782,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -786,6 +824,9 @@ Partial Public Class Form_sanad_ha1a
                 report.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
 16:
@@ -797,6 +838,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             Dim dataset As New DataSetSanad
@@ -806,6 +851,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 adapter.Fill(dataset.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
             '______________________________________________
 
@@ -933,6 +982,9 @@ Partial Public Class Form_sanad_ha1a
 
 
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
         '____________________________________________
@@ -945,6 +997,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             Dim dataset As New DataSetSanad
@@ -954,6 +1010,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 adapter.Fill(dataset.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
             '______________________________________________
 
@@ -1077,6 +1137,9 @@ Partial Public Class Form_sanad_ha1a
                 report.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
@@ -1118,6 +1181,9 @@ Partial Public Class Form_sanad_ha1a
 
                 report.PrintToPrinter(1, True, 1, 1000)
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         End If
 
@@ -1132,6 +1198,10 @@ Partial Public Class Form_sanad_ha1a
             Try
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
 
             Dim dataset As New DataSetSanad
@@ -1230,9 +1300,12 @@ Partial Public Class Form_sanad_ha1a
             Dim adapter As New SqlClient.SqlDataAdapter(sqla, Fensaro.set_data.con)
             Dim ds As New DataTable
             Try
-                ' A failed fill leaves chap_sanad empty. The report is still shown or printed.
                 adapter.Fill(dataset.Tables("chap_sanad"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                report.Close()
+                report.Dispose()
+                Exit Sub
             End Try
             '______________________________________________
 
@@ -1357,6 +1430,9 @@ Partial Public Class Form_sanad_ha1a
                 report.PrintToPrinter(1, True, 1, 1000)
 
             End If
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
 
         End If
