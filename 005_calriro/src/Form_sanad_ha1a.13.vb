@@ -90,6 +90,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
                 End If
                 If L = 1 Then
+                    If IsDBNull(DataGridView1.Rows(i).Cells(13).Value) Then DataGridView1.Rows(i).Cells(13).Value = False
                     If DataGridView1.Rows(i).Cells(19).Value = True And CDec(DataGridView1.Rows(i).Cells(6).Value.ToString) > 0 And TestShartBankR(i) = True And DataGridView1.Rows(i).Cells(13).Value = True Then
 
                         CodTaf += 1
@@ -647,6 +648,9 @@ Partial Public Class Form_sanad_ha1a
                     Exit Sub
                 End If
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                P.Close()
+                P.Dispose()
 
             End If
         End If
