@@ -89,6 +89,7 @@ Partial Public Class Form_sanad_ha1a
                     End If
 
                 ElseIf k = 1 Then
+                    If IsDBNull(DataGridView1.Rows(h).Cells(13).Value) Then DataGridView1.Rows(h).Cells(13).Value = False
                     If DataGridView1.Rows(h).Cells(19).Value = True And dt10r.Rows.Count < 1 And CDec(DataGridView1.Rows(h).Cells(6).Value.ToString) > 0 And TestShartBankR(h) = True And DataGridView1.Rows(h).Cells(13).Value = True Then
                         dt10d_t = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows(h).Cells(8).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows(h).Cells(9).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows(h).Cells(10).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows(h).Cells(11).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows(h).Cells(16).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows(h).Cells(14).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows(h).Cells(15).Value.ToString) & "     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", DataType.DataTable)
                         If dt10d_t.Rows.Count > 0 Then sh1 = Trim(dt10d_t.Rows(0).Item(0).ToString)

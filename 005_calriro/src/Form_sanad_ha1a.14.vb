@@ -174,6 +174,7 @@ Partial Public Class Form_sanad_ha1a
 
                 ' Same slot filling as the block above, limited to rows ticked in column 19.
                 If Rtotal = 1 Then
+                    If IsDBNull(DataGridView1.Rows(i9).Cells(13).Value) Then DataGridView1.Rows(i9).Cells(13).Value = False
                     shart = DataGridView1.Rows(i9).Cells(19).Value = True And CDec(DataGridView1.Rows(i9).Cells(6).Value.ToString) > 0 And TestShartBankR(i9) = True And DataGridView1.Rows(i9).Cells(13).Value = True
                     If shart Then
                         aa += 1
