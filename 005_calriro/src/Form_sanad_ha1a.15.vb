@@ -43,9 +43,10 @@ Partial Public Class Form_sanad_ha1a
                     chek = False
                 End Try
 
-                ' Column 6 must hold numeric text; CDec throws on anything else. Zero or negative
-                ' amounts end the method with no message.
-                If CDec(Me.DataGridView1.CurrentRow.Cells(6).Value.ToString()) > 0 Then
+                ' Non-empty column 6 text must be numeric; CDec throws on anything else. Empty, zero
+                ' or negative amounts end the method with no message.
+                Dim amountText As String = Convert.ToString(Me.DataGridView1.CurrentRow.Cells(6).Value)
+                If amountText.Trim() <> "" AndAlso CDec(amountText) > 0 Then
 
                     ' The line is found by fiscal year, the set_data scope codes, the row number
                     ' in column 18 and the voucher number in TextBox1. Val turns non-numeric text
@@ -89,6 +90,9 @@ Partial Public Class Form_sanad_ha1a
 
                         Form_gozaresh.CrystalReportViewer1.ReportSource = Re_taed_c
                         Form_gozaresh.ShowDialog()
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                        Re_taed_c.Close()
+                        Re_taed_c.Dispose()
                     End If
 
                 End If
