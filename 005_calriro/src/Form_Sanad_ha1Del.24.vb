@@ -37,9 +37,10 @@ Partial Public Class Form_sanad_ha1Del
             Catch ex As Exception
                 chek = False
             End Try
-            ' Only lines with a positive amount in column 5 print a receipt. Zero or negative does
-            ' nothing and shows no message.
-            If CDec(DataGridView1.CurrentRow.Cells(5).Value.ToString()) > 0 Then
+            ' Only lines with a positive amount in column 5 print a receipt. Empty, zero or negative
+            ' does nothing and shows no message.
+            Dim amountText As String = Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)
+            If amountText.Trim() <> "" AndAlso CDec(amountText) > 0 Then
                 ' Finds the deleted line by fiscal year, company codes, row number r (column 17)
                 ' and voucher number. Val turns non-numeric text into 0, and only the first row
                 ' found is used.
@@ -82,6 +83,9 @@ Partial Public Class Form_sanad_ha1Del
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = gozaresh
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    gozaresh.Close()
+                    gozaresh.Dispose()
                 End If
             End If
         End If
