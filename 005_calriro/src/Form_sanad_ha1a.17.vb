@@ -12,7 +12,7 @@ Partial Public Class Form_sanad_ha1a
     Public Sub InsertExcel()
         ' HDR=YES treats the first sheet row as column names, which the queries below use. IMEX=1
         ' reads mixed-type columns as text.
-        Dim cn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & "; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim cn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & "; Extended Properties='" & If(OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), "Excel 12.0 Xml", "Excel 8.0") & "; IMEX=1; HDR=YES'"
 
         Dim l As Integer = 0
         Dim dt As New DataTable
@@ -38,11 +38,12 @@ Partial Public Class Form_sanad_ha1a
                 Try
                     da2.Fill(dt)
                 Catch ex2 As Exception
-
+                    Pmsgbox.ShowMessage(1, "فرمت فایل اکسل صحیح نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End Try
         End Try
-        ' An empty sheet, or a file none of the queries could read, ends here with no message.
+        ' An empty sheet ends here with no message; a file none of the queries could read is
+        ' reported above.
         If dt.Rows.Count > 0 Then
             Try
                 ' Answering No leaves the database untouched; neither a backup nor any voucher is
@@ -169,11 +170,7 @@ Partial Public Class Form_sanad_ha1a
                         com1.Parameters.AddWithValue("@Creator", set_data.name_karbar)
 
 
-                        Try
-
-                            com1.ExecuteNonQuery()
-                        Catch ex As Exception
-                        End Try
+                        com1.ExecuteNonQuery()
                     End If
 
                     Dim dhesab As New DataTable
