@@ -190,7 +190,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
         ' IMEX=1 reads mixed-type columns as text and HDR=YES takes the first sheet row as column
         ' names. The export writes two header rows, so dtexcell row 0 is the second header row,
         ' and the loop below starts at 1 to skip it.
-        Dim str As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim str As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='" + If(OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), "Excel 12.0 Xml", "Excel 8.0") + "; IMEX=1; HDR=YES'"
 
         Dim dtexcell As New DataTable
 

@@ -147,7 +147,7 @@ Partial Public Class Form_Budget_Pishnahadi_Daramad99
 
         ' IMEX=1 reads mixed-type columns as text, and HDR=YES treats the first sheet row as
         ' column names.
-        Dim stConn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & "; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim stConn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & OpenFileDialog1.FileName & "; Extended Properties='" & If(OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), "Excel 12.0 Xml", "Excel 8.0") & "; IMEX=1; HDR=YES'"
         Dim DT As New DataTable
         Dim oleDa As New OleDb.OleDbDataAdapter("Select * From [Sheet1$]", stConn)
         Try

@@ -84,7 +84,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         End If
         ' HDR=YES takes column names from the first row. IMEX=1 reads mixed-type columns as text,
         ' which is why every value goes through Val.
-        Dim ExcellConnectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='Excel 8.0; IMEX=1; HDR=YES'"
+        Dim ExcellConnectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + OpenFileDialog1.FileName + "; Extended Properties='" + If(OpenFileDialog1.FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase), "Excel 12.0 Xml", "Excel 8.0") + "; IMEX=1; HDR=YES'"
 
 
         Dim dt4 As New DataTable
