@@ -173,6 +173,9 @@ Partial Public Class Form_sorataglam2
             End If
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            fr.Close()
+            fr.Dispose()
         End Try
     End Sub
 
@@ -282,24 +285,30 @@ Partial Public Class Form_sorataglam2
                 set_data.con.Open()
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ds_sr = New DataSetSoratRiz()
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        ds_sr.EnforceConstraints = False
         da_d = New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", set_data.con)
         AddSoratAglamParams(da_d)
         dt_d = New DataTable
         Try
             da_d.Fill(ds_sr.Tables("dehyari"))
-        Catch
-
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         da_sl = New SqlClient.SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", set_data.con)
         AddSoratAglamParams(da_sl)
         dt_sl = New DataTable
         Try
             da_sl.Fill(ds_sr.Tables("SoratAglam1"))
-        Catch
-
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         Try
             DataGridView1.EndEdit()
@@ -323,8 +332,9 @@ Partial Public Class Form_sorataglam2
         dt_s2 = New DataTable
         Try
             da_s2.Fill(ds_sr.Tables("SoratAglam2"))
-        Catch
-
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
@@ -333,8 +343,9 @@ Partial Public Class Form_sorataglam2
         dt_az = New DataTable
         Try
             da_az.Fill(ds_sr.Tables("code_hasab"))
-        Catch
-
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
@@ -365,7 +376,10 @@ Partial Public Class Form_sorataglam2
                 fr.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            fr.Close()
+            fr.Dispose()
         End Try
 
     End Sub

@@ -147,6 +147,10 @@ Partial Public Class Form_sorataglam2
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            rpt_sorat_riz.Close()
+            rpt_sorat_riz.Dispose()
         End Try
     End Sub
     Private Sub CopyToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles CopyToolStripButton.Click

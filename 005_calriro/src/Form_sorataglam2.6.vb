@@ -153,12 +153,17 @@ Partial Public Class Form_sorataglam2
             Catch ex As Exception
             End Try
             Dim ds1 As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds1.EnforceConstraints = False
             Dim da0 As New SqlDataAdapter("select  * from  dehyari  where   code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", Fensaro.set_data.con)
             Dim dt0 As New DataTable
             Try
                 da0.Fill(ds1.Tables("dehyari"))
-            Catch
-
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rp1.Dispose()
+                Exit Sub
             End Try
 
             Dim da1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s='" & Val(TextBox1.Text) & "'  and   salmali='" & id_salmali & "'  and  code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", Fensaro.set_data.con)
@@ -343,6 +348,10 @@ Partial Public Class Form_sorataglam2
                     rp1.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                rp1.Close()
+                rp1.Dispose()
             End Try
         Else
             ' Any formatDarkhastKharid value other than 0 or 1 ends up here. The data loading and
@@ -353,12 +362,17 @@ Partial Public Class Form_sorataglam2
             Catch ex As Exception
             End Try
             Dim ds1 As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds1.EnforceConstraints = False
             Dim da0 As New SqlDataAdapter("select  * from  dehyari  where   code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", Fensaro.set_data.con)
             Dim dt0 As New DataTable
             Try
                 da0.Fill(ds1.Tables("dehyari"))
-            Catch
-
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                rp1.Dispose()
+                Exit Sub
             End Try
 
             Dim da1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s='" & Val(TextBox1.Text) & "'  and   salmali='" & id_salmali & "'  and  code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "' ", Fensaro.set_data.con)
@@ -515,6 +529,10 @@ Partial Public Class Form_sorataglam2
                     rp1.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                rp1.Close()
+                rp1.Dispose()
             End Try
 
         End If
