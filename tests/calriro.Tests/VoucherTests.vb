@@ -50,4 +50,22 @@ Public Class VoucherTests
             Leave(main)
         End Try
     End Sub
+
+    ' "مشخصات واریز" on the lines' menu of a new voucher that has no line yet (its grid empty after
+    ' New) has no line to give the details of: nothing opens and the window goes on.
+    <Fact>
+    Public Sub PaymentDetailsOfANewVoucherWithNoLinesOpenNothing()
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
+                               Sub(f)
+                                   Click(Item(f, "NewToolStripButton"))
+                                   Assert.Equal(0, Ctl(Of DataGridView)(f, "DataGridView1").Rows.Count)
+                                   Click(Item(f, "مشخصاتچکToolStripMenuItem"))
+                               End Sub)
+            Assert.Empty(seen)
+        Finally
+            Leave(main)
+        End Try
+    End Sub
 End Class
