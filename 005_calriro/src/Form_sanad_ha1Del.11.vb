@@ -14,16 +14,9 @@ Partial Public Class Form_sanad_ha1Del
                 ' The jump runs only when k is above zero. Clearing both before the deferred jump
                 ' makes it happen once, not on every later cell entry.
                 If k > 0 Then
-                    Dim rowM As Integer = m
-                    Dim colK As Integer = k
+                    Me.BeginInvoke(New Action(Of Integer, Integer)(AddressOf MoveToCell), m, k)
                     m = -1
                     k = -1
-                    Me.BeginInvoke(New MethodInvoker(Sub()
-                                                         Try
-                                                             DataGridView1.CurrentCell = DataGridView1.Rows(rowM).Cells(colK)
-                                                         Catch ex2 As Exception
-                                                         End Try
-                                                     End Sub))
                 End If
             Catch ex As Exception
             End Try

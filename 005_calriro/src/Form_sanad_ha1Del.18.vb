@@ -206,7 +206,7 @@ Partial Public Class Form_sanad_ha1Del
                         If i = 0 Then
                             ' Only a line with a positive amount is taken, so a zero-amount
                             ' petty-cash line does not end the search.
-                            If (TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0) And Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
+                            If Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
 
                                 dttmp = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows.Item(i_g).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows.Item(i_g).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows.Item(i_g).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows.Item(i_g).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows.Item(i_g).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows.Item(i_g).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows.Item(i_g).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                                 NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
@@ -219,7 +219,7 @@ Partial Public Class Form_sanad_ha1Del
                                 Exit For
                             End If
                         ElseIf i = 1 Then
-                            If DataGridView1.Rows.Item(i_g).Cells(18).Value = True And (TestTankhah(i_g) Or Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0) And Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
+                            If DataGridView1.Rows.Item(i_g).Cells(18).Value = True And Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString) > 0 Then
                                 dttmp = objDbfunctions.FunQry("SELECT  name_hv  from serch_hasab_vabaste where salmali=" & id_salmali & " and code_g=" & Val(DataGridView1.Rows.Item(i_g).Cells(7).Value.ToString) & "  and code_k=" & Val(DataGridView1.Rows.Item(i_g).Cells(8).Value.ToString) & "  and code_m=" & Val(DataGridView1.Rows.Item(i_g).Cells(9).Value.ToString) & "  and code_t=" & Val(DataGridView1.Rows.Item(i_g).Cells(10).Value.ToString) & "   and code_t2=" & Val(DataGridView1.Rows.Item(i_g).Cells(15).Value.ToString) & "  and code_groh=" & Val(DataGridView1.Rows.Item(i_g).Cells(13).Value.ToString) & "  and code_zirgroh=" & Val(DataGridView1.Rows.Item(i_g).Cells(14).Value.ToString) & "     and code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'", DataType.DataTable)
                                 NUM_Cheque = Val(Me.DataGridView1.Rows.Item(i_g).Cells(6).Value.ToString())
                                 nums += Val(DataGridView1.Rows.Item(i_g).Cells(5).Value.ToString)

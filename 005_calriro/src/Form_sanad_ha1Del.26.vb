@@ -170,7 +170,7 @@ Partial Public Class Form_sanad_ha1Del
                     ' level. Val turns blank or non-numeric cells into 0, so blanks only match
                     ' zero codes.
                     If Val(d.Rows(0).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(0).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(0).Item(2).ToString) = 0 Or Val(d.Rows(0).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(0).Item(3).ToString) = 0 Or Val(d.Rows(0).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(0).Item(4).ToString) = 0 Or Val(d.Rows(0).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = KolByR(d.Rows(0).Item(5).ToString)
+                        kol = Form_sanad_ha1a.KolByR(d.Rows(0).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -188,7 +188,7 @@ Partial Public Class Form_sanad_ha1Del
 
                 Try
                     If Val(d.Rows(1).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(1).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(1).Item(2).ToString) = 0 Or Val(d.Rows(1).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(1).Item(3).ToString) = 0 Or Val(d.Rows(1).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(1).Item(4).ToString) = 0 Or Val(d.Rows(1).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = KolByR(d.Rows(1).Item(5).ToString)
+                        kol = Form_sanad_ha1a.KolByR(d.Rows(1).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -204,7 +204,7 @@ Partial Public Class Form_sanad_ha1Del
 
                 Try
                     If Val(d.Rows(2).Item(0).ToString) = Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) And Val(d.Rows(2).Item(1).ToString) = Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) And (Val(d.Rows(2).Item(2).ToString) = 0 Or Val(d.Rows(2).Item(2).ToString) = Val(DataGridView1.Rows(i2).Cells(9).Value.ToString)) And (Val(d.Rows(2).Item(3).ToString) = 0 Or Val(d.Rows(2).Item(3).ToString) = Val(DataGridView1.Rows(i2).Cells(10).Value.ToString)) And (Val(d.Rows(2).Item(4).ToString) = 0 Or Val(d.Rows(2).Item(4).ToString) = Val(DataGridView1.Rows(i2).Cells(15).Value.ToString)) Then
-                        kol = KolByR(d.Rows(2).Item(5).ToString)
+                        kol = Form_sanad_ha1a.KolByR(d.Rows(2).Item(5).ToString)
                         nameb = DataGridView1.Rows(i2).Cells(3).Value.ToString.Trim
                         talb = DataGridView1.Rows(i2).Cells(4).Value.ToString
                         k = objDbfunctions.FunQry("select name_m from code_hasab where code_g='" & Val(DataGridView1.Rows(i2).Cells(7).Value.ToString) & "' and  code_k='" & Val(DataGridView1.Rows(i2).Cells(8).Value.ToString) & "' and     code_m='" & Val(DataGridView1.Rows(i2).Cells(9).Value.ToString) & "' and  code_t='" & Val(DataGridView1.Rows(i2).Cells(10).Value.ToString) & "' and   code_t2='" & Val(DataGridView1.Rows(i2).Cells(15).Value.ToString) & "' and      salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -335,14 +335,4 @@ Partial Public Class Form_sanad_ha1Del
 
     End Sub
 
-    Private Function KolByR(ByVal r As String) As String
-        Select Case Val(r)
-            Case 11
-                Return "سند پرداخت وجوه غیر قطعی - علی الحساب"
-            Case 12
-                Return "سند پرداخت وجوه غیر قطعی - پیش پرداخت"
-            Case Else
-                Return "سند پرداخت وجوه غیر قطعی - تنخواه گردان"
-        End Select
-    End Function
 End Class

@@ -12,7 +12,7 @@ Imports Newtonsoft.Json.Converters
 
 Partial Public Class Form_sanad_ha1a
 
-    Private Function KolByR(ByVal r As String) As String
+    Friend Shared Function KolByR(ByVal r As String) As String
         Select Case Val(r)
             Case 11
                 Return "سند پرداخت وجوه غیر قطعی - علی الحساب"

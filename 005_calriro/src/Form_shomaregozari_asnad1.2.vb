@@ -230,30 +230,11 @@ Partial Public Class Form_shomaregozari_asnad1
                 ' All updates go to the server as one batch in a single command. A transaction
                 ' wraps it, so statements that ran before a failing one are rolled back. The
                 ' backups above are a further way back.
-                Dim cm As SqlCommand
-                Dim tr As SqlTransaction = Nothing
-                cm = New SqlCommand
-
-                cm.Connection = ClsFunction.setcon()
-                cm.CommandText = zsqddl
-                cm.CommandType = CommandType.Text
-
-                Try
-                    tr = cm.Connection.BeginTransaction()
-                    cm.Transaction = tr
-                    cm.ExecuteNonQuery()
-                    tr.Commit()
-                Catch ex As Exception
-                    If tr IsNot Nothing Then
-                        Try
-                            tr.Rollback()
-                        Catch
-                        End Try
-                    End If
+                If Not objDbfunctions.funNonQry(zsqddl) Then
                     ' The exception detail is discarded and only a generic failure message is
                     ' shown. Updates that had already run are rolled back.
                     Pmsgbox.ShowMessage(1, "شماره گذاری سند انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                End Try
+                End If
             Else
 
                 ' Compact mode runs whenever the shift amount is empty. Every number at or above
@@ -334,27 +315,10 @@ Partial Public Class Form_shomaregozari_asnad1
                 ' same old set.
                 zsqddl = zsqddl & " update sanad1 set code_s=(select count(code_s)+1 from sanad1 as a  where code_s  <sanad1.code_s and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
 
-                Dim cm2 As SqlCommand
-                Dim tr As SqlTransaction = Nothing
-                cm2 = New SqlCommand
-                cm2.Connection = ClsFunction.setcon()
-                cm2.CommandText = zsqddl
-                cm2.CommandType = CommandType.Text
-                Try
-                    tr = cm2.Connection.BeginTransaction()
-                    cm2.Transaction = tr
-                    cm2.ExecuteNonQuery()
-                    tr.Commit()
-                Catch ex As Exception
-                    If tr IsNot Nothing Then
-                        Try
-                            tr.Rollback()
-                        Catch
-                        End Try
-                    End If
+                If Not objDbfunctions.funNonQry(zsqddl) Then
                     ' As in shift mode, statements that ran before the error are rolled back.
                     Pmsgbox.ShowMessage(1, "شماره گذاری سند انجام نشد", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                End Try
+                End If
 
 
             End If

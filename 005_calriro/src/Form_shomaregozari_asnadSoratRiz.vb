@@ -200,25 +200,10 @@ Public Class Form_shomaregozari_asnadSoratRiz
                 qury = qury & " update SoratAglam1 set code_s=code_s+" & Val(TextBox2.Text) & " where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                 qury = qury & " update SoratAglam2 set code_s=code_s+" & Val(TextBox2.Text) & " where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
                 qury = qury & " update sanad2 set sh_atf=sh_atf+" & Val(TextBox2.Text) & " where  noe_atf=N'صورت اقلام' and  sh_atf  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
-                Dim comand As New SqlCommand
-                Dim tr As SqlTransaction = Nothing
-                comand.Connection = ClsFunction.setcon()
-                comand.CommandText = qury
-                comand.CommandType = CommandType.Text
-                Try
-                    tr = comand.Connection.BeginTransaction()
-                    comand.Transaction = tr
-                    comand.ExecuteNonQuery()
-                    tr.Commit()
-                Catch ex As Exception
-                    If tr IsNot Nothing Then
-                        Try
-                            tr.Rollback()
-                        Catch
-                        End Try
-                    End If
+                ' One transaction: a failing statement leaves no table renumbered.
+                If Not objDbfunctions.funNonQry(qury) Then
                     Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
-                End Try
+                End If
             Else
                 Dim qury As String = ""
                 ' Compaction mode. This runs when no offset is given, or when both boxes are empty
@@ -232,25 +217,10 @@ Public Class Form_shomaregozari_asnadSoratRiz
                 ' SoratAglam2 are ranked against its unchanged numbers.
                 qury = qury & " update SoratAglam1 set code_s=(select count(code_s)+1 from SoratAglam1 as a  where code_s  <SoratAglam1.code_s and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') where code_s  >= '" & Val(TextBox1.Text) & "' and salmali='" & id_salmali.ToString & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'"
 
-                Dim comand As New SqlCommand
-                Dim tr As SqlTransaction = Nothing
-                comand.Connection = ClsFunction.setcon()
-                comand.CommandText = qury
-                comand.CommandType = CommandType.Text
-                Try
-                    tr = comand.Connection.BeginTransaction()
-                    comand.Transaction = tr
-                    comand.ExecuteNonQuery()
-                    tr.Commit()
-                Catch ex As Exception
-                    If tr IsNot Nothing Then
-                        Try
-                            tr.Rollback()
-                        Catch
-                        End Try
-                    End If
+                ' One transaction: a failing statement leaves no table renumbered.
+                If Not objDbfunctions.funNonQry(qury) Then
                     Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
-                End Try
+                End If
             End If
             ' Logged after either mode, even when the update failed, since the Catch above does
             ' not exit. The from number goes into sh_m_as and the offset text into date_m_as.
