@@ -36,22 +36,27 @@ Partial Public Class Form_sorataglam2
             Dim r As New GabzResidAnbar
 
             Try
-                ' The shared connection is opened once and left open. Every Fill below swallows
-                ' its errors, so a failed query leaves its table empty and the report is still
-                ' shown.
+                ' The shared connection is opened once and left open. A Fill below that fails
+                ' shows its error and stops, so no report is shown from an empty or partial
+                ' table.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then
                     Fensaro.set_data.con.Open()
                 End If
             Catch ex As Exception
             End Try
             Dim ds As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds.EnforceConstraints = False
             Dim ds0 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratParameters(ds0.SelectCommand)
             Dim dt0 As New DataTable
             Try
 
                 ds0.Fill(ds.Tables("dehyari"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Dim ds1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -61,7 +66,9 @@ Partial Public Class Form_sorataglam2
             Try
 
                 ds1.Fill(ds.Tables("SoratAglam1"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Try
                 ' Commits a pending check-box edit so that a box ticked just before printing is
@@ -88,7 +95,9 @@ Partial Public Class Form_sorataglam2
             Try
 
                 ds2.Fill(ds.Tables("SoratAglam2"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             r.SetDataSource(ds)
@@ -126,6 +135,7 @@ Partial Public Class Form_sorataglam2
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = r
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
                 Else
                     ' Prints one copy, not collated, pages 1 to 1000. Pages past 1000 are not
                     ' printed.
@@ -133,6 +143,10 @@ Partial Public Class Form_sorataglam2
 
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                r.Close()
+                r.Dispose()
             End Try
 
         End If
@@ -149,13 +163,18 @@ Partial Public Class Form_sorataglam2
             Catch ex As Exception
             End Try
             Dim ds As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds.EnforceConstraints = False
             Dim ds0 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratParameters(ds0.SelectCommand)
             Dim dt0 As New DataTable
             Try
 
                 ds0.Fill(ds.Tables("dehyari"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Dim ds1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -165,7 +184,9 @@ Partial Public Class Form_sorataglam2
             Try
 
                 ds1.Fill(ds.Tables("SoratAglam1"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Try
                 DataGridView1.EndEdit()
@@ -186,7 +207,9 @@ Partial Public Class Form_sorataglam2
             Try
 
                 ds2.Fill(ds.Tables("SoratAglam2"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             r.SetDataSource(ds)
@@ -240,13 +263,18 @@ Partial Public Class Form_sorataglam2
         Catch ex As Exception
         End Try
         Dim ds As New DataSetSoratRiz
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        ds.EnforceConstraints = False
         Dim ds0 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
         AddSoratParameters(ds0.SelectCommand)
         Dim dt0 As New DataTable
         Try
 
             ds0.Fill(ds.Tables("dehyari"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Dim ds1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -256,7 +284,9 @@ Partial Public Class Form_sorataglam2
         Try
 
             ds1.Fill(ds.Tables("SoratAglam1"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         Try
             DataGridView1.EndEdit()
@@ -277,7 +307,9 @@ Partial Public Class Form_sorataglam2
         Try
 
             ds2.Fill(ds.Tables("SoratAglam2"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' Filtered by salmali and the location codes only, not by statement number.
         Dim ds3 As New SqlDataAdapter(" select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -285,7 +317,9 @@ Partial Public Class Form_sorataglam2
         Dim dt3 As New DataTable
         Try
             ds3.Fill(ds.Tables("code_hasab"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         r.SetDataSource(ds)
         chap_samat = True
@@ -314,10 +348,15 @@ Partial Public Class Form_sorataglam2
             If noechap = 0 Then
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
             Else
                 r.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            r.Close()
+            r.Dispose()
         End Try
 
 
