@@ -16,15 +16,24 @@ Partial Public Class Form_sorataglam2
         Try
             If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Dim ds As New DataSetSoratRiz
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        ds.EnforceConstraints = False
         Dim daDehyari As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
         AddLocationParameters(daDehyari.SelectCommand)
         Dim dtDehyari As New DataTable
         Try
             daDehyari.Fill(ds.Tables("dehyari"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Dim daSorat1 As New SqlDataAdapter(" select  * from  SoratAglam1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -35,7 +44,10 @@ Partial Public Class Form_sorataglam2
         Dim dtSorat1 As New DataTable
         Try
             daSorat1.Fill(ds.Tables("SoratAglam1"))
-        Catch
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            rpt.Dispose()
+            Exit Sub
         End Try
 
         Try
@@ -99,6 +111,10 @@ Partial Public Class Form_sorataglam2
                 rpt.PrintToPrinter(1, False, 1, 1000)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        Finally
+            rpt.Close()
+            rpt.Dispose()
         End Try
     End Sub
 
