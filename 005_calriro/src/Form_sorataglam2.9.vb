@@ -38,21 +38,25 @@ Partial Public Class Form_sorataglam2
             Dim cr As New SorratMajles3()
 
             Try
-                ' An open failure is swallowed, so each Fill below fails in turn and the report
-                ' shows empty tables instead of an error.
+                ' An open failure is swallowed, so the first Fill below fails and its error is
+                ' shown instead of the report.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
             End Try
 
             Dim ds As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds.EnforceConstraints = False
             Dim da As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratAglamParameters(da.SelectCommand)
             Dim dx As New DataTable
             Try
-                ' Fill errors are ignored, which leaves the typed table empty rather than stopping
-                ' the report.
+                ' Fill errors are shown to the user and stop the report.
                 da.Fill(ds.Tables("dehyari"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
 
@@ -61,7 +65,9 @@ Partial Public Class Form_sorataglam2
             Dim dt1 As New DataTable
             Try
                 Dao.Fill(ds.Tables("SoratAglam1"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
             Try
@@ -87,7 +93,9 @@ Partial Public Class Form_sorataglam2
             Dim dt2 As New DataTable
             Try
                 Dao1.Fill(ds.Tables("SoratAglam2"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
             ' Account codes are not limited by code_s; they cover the whole fiscal year and
@@ -97,7 +105,9 @@ Partial Public Class Form_sorataglam2
             Dim dt3 As New DataTable
             Try
                 Dao2.Fill(ds.Tables("code_hasab"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
             cr.SetDataSource(ds)
             chap_samat = True
@@ -127,7 +137,7 @@ Partial Public Class Form_sorataglam2
             cr.RecordSelectionFormula = "{SoratAglam1.salmali}=" & Trim(set_data.id_salmali) & " and {SoratAglam1.code_s}=" & Val(TextBox1.Text) & " and {SoratAglam1.code_a}='" & Trim(set_data.code_a) & "' and {SoratAglam1.code_sh}='" & Trim(set_data.code_sh) & "' and {SoratAglam1.code_b}='" & Trim(set_data.code_b) & "' and {SoratAglam1.code_da}='" & Trim(set_data.code_da) & "' and {SoratAglam1.code_dy}='" & Trim(set_data.code_dy) & "'"
             Try
                 ' noechap 0 previews in a modal viewer; any other value prints straight to the
-                ' default printer, and errors from either are swallowed.
+                ' default printer, and errors from either are shown to the user.
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = cr
                     Form_gozaresh.ShowDialog()
@@ -136,6 +146,7 @@ Partial Public Class Form_sorataglam2
                     cr.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
@@ -150,12 +161,17 @@ Partial Public Class Form_sorataglam2
             End Try
 
             Dim ds As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            ds.EnforceConstraints = False
             Dim da As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratAglamParameters(da.SelectCommand)
             Dim dx As New DataTable
             Try
                 da.Fill(ds.Tables("dehyari"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
 
@@ -164,7 +180,9 @@ Partial Public Class Form_sorataglam2
             Dim dt1 As New DataTable
             Try
                 Dao.Fill(ds.Tables("SoratAglam1"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
             Try
@@ -190,7 +208,9 @@ Partial Public Class Form_sorataglam2
             Try
                 Dao1.Fill(ds.Tables("SoratAglam2"))
 
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
             Dim Dao2 As New SqlClient.SqlDataAdapter(" select  * from  code_hasab  where     salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -198,7 +218,9 @@ Partial Public Class Form_sorataglam2
             Dim dt3 As New DataTable
             Try
                 Dao2.Fill(ds.Tables("code_hasab"))
-            Catch
+            Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Return
             End Try
 
             cr.SetDataSource(ds)
@@ -230,6 +252,7 @@ Partial Public Class Form_sorataglam2
                     cr.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
