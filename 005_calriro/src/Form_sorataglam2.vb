@@ -93,6 +93,8 @@ Partial Public Class Form_sorataglam2
         Try ' insert command in the try block.
             ins1.ExecuteNonQuery()
         Catch ex As Exception
+            ShowMessage(MessageTyp.MsgError, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Function
         End Try
         ' The header is written after its first line. Both take code_s from the same rule on
         ' TextBox1, so they must stay in step.
@@ -136,6 +138,9 @@ Partial Public Class Form_sorataglam2
         Try ' insert command in the try block.
             ins.ExecuteNonQuery()
         Catch ex As Exception
+            If Trim(TextBox1.Text) = "" Then id = 0
+            ShowMessage(MessageTyp.MsgError, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Function
         End Try
 
 
@@ -212,6 +217,14 @@ Partial Public Class Form_sorataglam2
             Form_Entekhabe_Sharh.ShowDialog()
             Form_Entekhabe_Sharh.noe = ""
         ElseIf e.KeyCode = Keys.Enter Then
+            Dim dt2 As New DataTable
+            ' This blocks on noe 1 or 2. insert checks only noe 1, so from this handler both kinds
+            ' stop before insert runs.
+            dt2 = objDbfunctions.FunQry("select  * from  sanad where  (noe='1' or noe='2')  AND salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
+            If dt2.Rows.Count > 0 Then
+                ShowMessage(MessageTyp.MsgError, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
             If DataGridView1.Rows.Count < 1 Then
 
                 ' With an empty grid, this deletes every line of the current year and branch whose
@@ -235,15 +248,9 @@ Partial Public Class Form_sorataglam2
             Try
                 upd.ExecuteNonQuery()
             Catch ex As Exception
-            End Try
-            Dim dt2 As New DataTable
-            ' This blocks on noe 1 or 2. insert checks only noe 1, so from this handler both kinds
-            ' stop before insert runs.
-            dt2 = objDbfunctions.FunQry("select  * from  sanad where  (noe='1' or noe='2')  AND salmali='" & set_data.id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-            If dt2.Rows.Count > 0 Then
-                ShowMessage(MessageTyp.MsgError, "حسابها بسته شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                ShowMessage(MessageTyp.MsgError, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
-            End If
+            End Try
             ' id is set only when insert assigns a new number, and it starts at 0. Any other
             ' number in TextBox1 is refused as opened by another user. An empty TextBox1 gives Val
             ' 0, so it matches the initial id of 0.
@@ -312,6 +319,7 @@ Partial Public Class Form_sorataglam2
             End If
 
         Catch ex As Exception
+            ShowMessage(MessageTyp.MsgError, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
