@@ -17,12 +17,13 @@ Partial Public Class Form_soratvazyat
         Dim SorratRiz As New DataSetSoratRiz
 
         Try
-            ' The shared connection is opened only when closed. An open failure is ignored, and
-            ' every fill below then fails silently.
+            ' The shared connection is opened only when closed. An open failure shows its message
+            ' and nothing is printed.
             If con.State = ConnectionState.Closed Then con.Open()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Dim SDA1 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
@@ -209,7 +210,8 @@ Partial Public Class Form_soratvazyat
             If con.State = ConnectionState.Closed Then con.Open()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Dim SDA1 As New SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", con)
