@@ -48,6 +48,7 @@ Partial Public Class Form_soratvazyat
             If TIdBank.Text = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا پیمانکار را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 TIdBank.Focus()
+                Exit Sub
             End If
 
             sabt1()
