@@ -38,6 +38,7 @@ Partial Public Class Form_soratvazyat
                 If Trim(date_s) < date_r Then
                     Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از برگه  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     date_s = date_r
+                    TextBox2.Text = date_r
                     TextBox2.SelectAll()
                     Exit Function
                 End If
