@@ -44,6 +44,10 @@ Partial Public Class Form_soratvazyat
             cmd_flag.Parameters.AddWithValue("@code_s", TextBox1.Text)
             cmd_flag.CommandType = CommandType.Text
             cmd_flag.ExecuteNonQuery()
+            If dt.Rows.Count = 0 Then
+                Call reset()
+                Exit Try
+            End If
             TextBox1.Text = Trim(dt.Rows(0)("code_s").ToString)
             TextBox2.Text = Trim(dt.Rows(0)("date_s").ToString)
             TextBox3.Text = Trim(dt.Rows(0)("sharh").ToString)
