@@ -21,22 +21,27 @@ Partial Public Class Form_soratvazyat
 
             Try
                 ' The connection is shared and opened only when closed. An open failure is
-                ' swallowed, so the fills below then fail silently too.
+                ' swallowed here, and the first fill below opens it again and reports the error.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then
                     Fensaro.set_data.con.Open()
                 End If
             Catch ex As Exception
             End Try
             Dim crs As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            crs.EnforceConstraints = False
 
             Dim SDAdeh As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratParameters(SDAdeh.SelectCommand)
             Dim dtdeh As New DataTable
             Try
-                ' Each fill swallows its own errors. A failed query leaves its table empty, and
-                ' the report still opens.
+                ' A failed dehyari query is reported and printing stops. The other fills swallow
+                ' their own errors, leaving their table empty, and the report still opens.
                 SDAdeh.Fill(crs.Tables("dehyari"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Dim SDAsoratVazyat1 As New SqlClient.SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -253,8 +258,9 @@ Partial Public Class Form_soratvazyat
         Dim str As String = ""
         ' Amounts longer than three digits are split in two. The leading digits get "000" appended
         ' and go to Adad, and the last three digits go to Three. For "1250300", Adad gets 1250000
-        ' and Three gets 300. The text must be digits only, because CType throws on anything else
-        ' and nothing here catches it.
+        ' and Three gets 300. The text must be digits only, because CType throws on anything else;
+        ' the error is then shown and nothing is printed.
+        Try
         If Len(Trim(TextboxX_fensaro4.Text)) > 3 Then
             ' If the last three digits give no words from Three (as with "000"), the " و " joiner
             ' is left out so the phrase does not end in a dangling conjunction.
@@ -277,6 +283,10 @@ Partial Public Class Form_soratvazyat
             ' of throwing.
             str = (Three(CType(Trim((Val(Me.TextboxX_fensaro4.Text) & "")), Integer))) & " ریال"
         End If
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
 
         ' The spelled-out amount always ends with " ریال".
         rptdoc.SetParameterValue("mab", str)
