@@ -26,8 +26,8 @@ Partial Public Class Form_soratvazyat
         Else
 
 
-            ' If printing fails, it is tried once more. If the second try also fails, only
-            ' TextBox1 is cleared, so no code is left in it.
+            ' If printing fails, it is tried once more. If the second try also fails,
+            ' TextBox1 is cleared, so no code is left in it, and the error is shown.
             Try
                 ' db_show_k runs after TextBox1 is set and before print_SanadHazine, because it
                 ' works from the code placed in the box.
@@ -47,6 +47,7 @@ Partial Public Class Form_soratvazyat
                     Catch ex2 As Exception
 
                     End Try
+                    Pmsgbox.ShowMessage(1, ex1.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
 
             End Try
@@ -74,14 +75,15 @@ Partial Public Class Form_soratvazyat
         End If
         Dim repo As New SoratAglamTanlhah
         Try
-            ' The shared connection is opened only when it is closed. A failed open is swallowed,
-            ' so the fills below fail too and the report shows empty tables.
+            ' The shared connection is opened only when it is closed. A failed open shows the
+            ' error and no report is shown.
             If Fensaro.set_data.con.State = ConnectionState.Closed Then
 
                 Fensaro.set_data.con.Open()
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         Dim ds1 As New DataSetSoratRiz
         Dim da As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -221,6 +223,7 @@ Partial Public Class Form_soratvazyat
         repo.SetDataSource(ds1)
         chap_samat = True
         rep_set.seting(repo)
+        chap_samat = False
         Try
             repo.SetParameterValue("namesh", name_sh)
             repo.SetParameterValue("nameb", name_b.Replace("بخش", ""))
