@@ -332,7 +332,9 @@ Partial Public Class Form_tarif_hasab
                         If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
                     Catch ex1 As Exception
                     End Try
-                    com2.ExecuteNonQuery()
+                    If com2.ExecuteNonQuery() = 0 Then
+                        ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    End If
                     If (code_g = 7 Or code_g = 8) And set_narmafzar.NoeMali <> 4 And set_narmafzar.NoeVorod <> 1 And set_narmafzar.NoeMali <> -1 And set_narmafzar.NoeMali <> 3 Then
                         Dim com3 As SqlCommand
                         com3 = com2
@@ -357,8 +359,7 @@ Partial Public Class Form_tarif_hasab
                     Dim com3 As New SqlCommand
                     com3.Connection = ClsFunction.setcon()
                     Dim dtbank As New DataTable
-                    objDbfunctions.FunQry("delete from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ", ClsFunction.DataType.DataTable)
-                    com3.CommandText = "insert into moshakhasat_bank(ShSheba,salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values" & "(@ShSheba,@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek)"
+                    com3.CommandText = "BEGIN TRY BEGIN TRAN; delete from moshakhasat_bank where salmali=" & Val(dtُُSal.Rows.Item(i).Item(0).ToString) & " and  code_g=" & code_g & " and code_k=" & code_k & "  and code_m=" & code_m & " and code_t=" & Val(TextBoxX1.Text) & " ; insert into moshakhasat_bank(ShSheba,salmali, code_g, code_k, code_m, code_t, code_t2, code_shobe, shomare_hesab, name_hesab, noe_hasab, format_chap_chek, chek)values" & "(@ShSheba,@salmali,@code_g,@code_k,@code_m,@code_t,@code_t2,@code_shobe,@shomare_hesab,@name_hesab,@noe_hasab,@format_chap_chek,@chek); COMMIT TRAN; END TRY BEGIN CATCH IF @@TRANCOUNT > 0 ROLLBACK TRAN; DECLARE @msg nvarchar(2048); SET @msg = ERROR_MESSAGE(); RAISERROR(@msg, 16, 1); END CATCH"
                     com3.Parameters.AddWithValue("@ShSheba", Trim(Form_tarif_hasab_Bank1.TShSheba.Text))
                     com3.Parameters.AddWithValue("@salmali", Val(dtُُSal.Rows.Item(i).Item(0).ToString))
                     com3.Parameters.AddWithValue("@code_g", code_g)
@@ -381,6 +382,7 @@ Partial Public Class Form_tarif_hasab
                         com3.ExecuteNonQuery()
                         sabt_tanzimatfish()
                     Catch x3 As Exception
+                        ShowMessage(1, x3.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 End If
             End If
