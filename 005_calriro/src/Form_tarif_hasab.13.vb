@@ -530,6 +530,9 @@ Partial Public Class Form_tarif_hasab
                                                 Try
                                                     cmd.ExecuteNonQuery()
                                                 Catch ex As Exception
+                                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK,
+                                                        MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                                    Exit Sub
 
                                                 End Try
 
@@ -669,6 +672,8 @@ Partial Public Class Form_tarif_hasab
                                                     Try
                                                         cmd2.ExecuteNonQuery()
                                                     Catch ex As Exception
+                                                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK,
+                                                            MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                                                     End Try
 
@@ -727,6 +732,8 @@ Partial Public Class Form_tarif_hasab
                                                     ' written without an exception.
                                                     sabt_tanzimatfish()
                                                 Catch ex As Exception
+                                                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK,
+                                                        MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                                                 End Try
 
