@@ -351,11 +351,12 @@ countmJ:
                         cmdtl1.ExecuteNonQuery()
                     End Try
                 End If
-                ' Runs for every year in dtُُSal and has no village filter. For groups 6 and 7 it
+                ' Runs for every year in dtُُSal, for this village only (also with CheckBox1 checked: the
+                ' copies in other villages carry codes of their own). For groups 6 and 7 it
                 ' only changes years that already hold a row. The combo SelectedIndex is stored,
                 ' so the order of ComboBoxEx4 and ComboBoxEx5 items gives saved values their
                 ' meaning; -1 is stored when nothing is selected.
-                objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and  code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "'  ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" update tafsili_hasab2 set NoeEtebar='" & ComboBoxEx4.SelectedIndex & "' ,NoeMasraf='" & ComboBoxEx5.SelectedIndex & "'    where   salmali='" & Val(dtُُSal.Rows(counts).Item(0).ToString) & "'  and  code_t2='" & TextBoxX1.Text.Replace("'", "''") & "'  and code_t='" & code_t & "'  and code_m='" & code_m & "' and code_k='" & code_k & "'  and code_g='" & code_g & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
             Next
             ' Bank details are written only when an account name is entered in
             ' Form_tarif_hasab_Bank1.t8. Each year gets an insert when no moshakhasat_bank row
@@ -400,9 +401,10 @@ countmJ:
                         Try
                             cmdBank.ExecuteNonQuery()
                             ' sabt_tanzimatfish runs only when the bank write did not throw; an
-                            ' exception skips it and is ignored.
+                            ' exception skips it and is reported.
                             sabt_tanzimatfish()
                         Catch ex As Exception
+                            Call Pmsgbox.ShowMessage(1, "ثبت مشخصات بانک انجام نشد" & " " & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
                     End If
                     If CheckBox1.Checked <> True Then
