@@ -391,7 +391,7 @@ Partial Public Class Form_tarif_hasab
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.DefaultButton1)
         End Try
 
     End Sub
@@ -433,7 +433,7 @@ Partial Public Class Form_tarif_hasab
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.DefaultButton1)
         End Try
 
     End Sub
@@ -476,7 +476,7 @@ Partial Public Class Form_tarif_hasab
             End Try
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.DefaultButton1)
         End Try
 
     End Sub
@@ -515,7 +515,7 @@ Partial Public Class Form_tarif_hasab
             End Try
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.DefaultButton1)
         End Try
 
     End Sub
