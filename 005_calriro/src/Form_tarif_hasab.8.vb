@@ -89,7 +89,7 @@ Partial Public Class Form_tarif_hasab
                                 Dim code_k As Integer = Val(objDbfunctions.FunQry(" select max(code_k) as max from kol_hasab where salmali=" & Val(da_Dehyari_Sal.Rows(0)(0).ToString.Trim) & " and  code_a='" & da_Dehyari.Rows(i_D)(0).ToString.Trim & "'  and code_sh='" & da_Dehyari.Rows(i_D)(1).ToString.Trim & "' and code_b='" & da_Dehyari.Rows(i_D)(2).ToString.Trim & "' and code_da='" & da_Dehyari.Rows(i_D)(3).ToString.Trim & "' and code_dy='" & da_Dehyari.Rows(i_D)(4).ToString.Trim & "' and  code_g=" & code_g & " ", ClsFunction.DataType.Int16).ToString) + 1
                                 Dim cmd1 As New SqlCommand
                                 cmd1.Connection = ClsFunction.setcon()
-                                cmd1.CommandText = "insert into kol_hasab(code_boje,salmali,code_g,code_k,name_k,mahiat_h,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,DateSabt)values(@code_boje,@salmali,@code_g,@code_k,@name_k,@mahiat_h,@code_h,@sharh,@code_a,@code_sh,@code_b,@code_da,@code_dy,@DateSabt)"
+                                cmd1.CommandText = "insert into kol_hasab(code_boje,salmali,code_g,code_k,name_k,mahiat_h,code_h,sharh,code_a,code_sh,code_b,code_da,code_dy,DateSabt,Sagf)values(@code_boje,@salmali,@code_g,@code_k,@name_k,@mahiat_h,@code_h,@sharh,@code_a,@code_sh,@code_b,@code_da,@code_dy,@DateSabt,@Sagf)"
                                 cmd1.Parameters.AddWithValue("@code_boje", Trim(TextBoxX14.Text))
                                 cmd1.Parameters.AddWithValue("@salmali", Val(da_Dehyari_Sal.Rows(0)(0).ToString.Trim))
                                 cmd1.Parameters.AddWithValue("@code_g", code_g)
@@ -104,6 +104,7 @@ Partial Public Class Form_tarif_hasab
                                 cmd1.Parameters.AddWithValue("@code_da", da_Dehyari.Rows(i_D)(3).ToString)
                                 cmd1.Parameters.AddWithValue("@code_dy", da_Dehyari.Rows(i_D)(4).ToString)
                                 cmd1.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
+                                cmd1.Parameters.AddWithValue("@Sagf", Val(TextboxX_fensaro1.Text.Replace(",", "").Replace("،", "")))
                                 cmd1.ExecuteNonQuery()
                             End If
                         Next
