@@ -31,7 +31,11 @@ Partial Public Class Form_tarif_hasab_Vabaste
         If TabControl1.SelectedTab.Name = "TabItem3" Then
             ' This level reuses the code_m already held in the field from an earlier selection.
             ' Only code_m1 comes from the text box.
-            code_m1 = Trim(TextBox1.Text)
+            If Not Integer.TryParse(Trim(TextBox1.Text), code_m1) Then
+                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox1.Focus()
+                Exit Sub
+            End If
             sh = " and code_m2=0   and code_m1='" & code_m1 & "'   "
             shd = " and code_m2d=0   and code_m1d='" & code_m1 & "'   "
 
@@ -81,14 +85,15 @@ Partial Public Class Form_tarif_hasab_Vabaste
             TextBox1.Focus()
             Exit Sub
         End If
-        ' The cheque receiver, receipts and payroll checks run only for first-level codes.
+        ' The cheque receiver check runs at every level; the receipts and payroll checks run only
+        ' for first-level codes.
+        dtab = objDbfunctions.FunQry("SELECT code_goroh  from sanad2  where code_goroh_d ='" & SqlText(TextBoxX8.Text) & "' and code_zirgoroh_d='" & code_m & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shd, ClsFunction.DataType.DataTable)
+        If dtab.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "کد  " & TextBox1.Text & " در دریافت کننده چک استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            TextBox1.Focus()
+            Exit Sub
+        End If
         If TabControl1.SelectedTab.Name = "TabItem2" Then
-            dtab = objDbfunctions.FunQry("SELECT code_goroh  from sanad2  where code_goroh_d ='" & SqlText(TextBoxX8.Text) & "' and code_zirgoroh_d='" & code_m & "' and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'" & shd, ClsFunction.DataType.DataTable)
-            If dtab.Rows.Count > 0 Then
-                Pmsgbox.ShowMessage(1, "کد  " & TextBox1.Text & " در دریافت کننده چک استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextBox1.Focus()
-                Exit Sub
-            End If
 
             dtab = objDbfunctions.FunQry("SELECT code_gv_h_a  from daryaft2  where code_gv_h_a ='" & SqlText(TextBoxX8.Text) & "' and code_zv_h_a='" & code_m & "'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dtab.Rows.Count > 0 Then
