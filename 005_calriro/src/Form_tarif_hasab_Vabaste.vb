@@ -31,10 +31,10 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Try
             TextBox1.Text = Trim(DataGridView2.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView2.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView2.CurrentRow.Cells(3).Value)
-            ' The cell text is converted to Boolean by Visual Basic rules. A value that cannot
-            ' convert throws, so the remaining lines of this handler are skipped.
-            CheckBoxX1.Checked = Trim(DataGridView2.CurrentRow.Cells(2).Value)
+            TextBox3.Text = Trim(DataGridView2.CurrentRow.Cells(3).Value & "")
+            ' The cell text is converted to Boolean by Visual Basic rules. An empty cell counts as
+            ' not closed. A value that cannot convert throws, so the remaining lines of this handler are skipped.
+            CheckBoxX1.Checked = (Trim(DataGridView2.CurrentRow.Cells(2).Value & "") <> "") AndAlso Trim(DataGridView2.CurrentRow.Cells(2).Value & "")
             ' Val gives 0 for an empty or non-numeric cell. Only DataGridView2 fills t2 and t3;
             ' the other grids leave them as they were.
             t2.Text = Val(DataGridView2.CurrentRow.Cells(6).Value)
@@ -153,7 +153,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
                         cmd.Parameters.AddWithValue("@sharh", Trim(TextBox3.Text))
                         cmd.Parameters.AddWithValue("@gofl", Val(CheckBoxX1.Checked))
                         cmd.Parameters.AddWithValue("@DateSabt", date_roze)
-                        cmd.Parameters.AddWithValue("@code_m", TextBox1.Text)
+                        cmd.Parameters.AddWithValue("@code_m", Trim(TextBox1.Text))
                         cmd.Parameters.AddWithValue("@salmali", Val(dt1.Rows(i).Item(0).ToString))
                         cmd.Parameters.AddWithValue("@code_a", code_a)
                         cmd.Parameters.AddWithValue("@code_sh", code_sh)
