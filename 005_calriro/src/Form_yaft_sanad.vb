@@ -28,8 +28,8 @@ Public Class Form_yaft_sanad
             If e.KeyCode = Keys.Enter Then
                 Try
                     For i = 0 To My.Forms.Form_sanad_ha1a.DataGridView1.Rows.Count - 1
-                        ' Here column 0 of both grids is compared.
-                        If My.Forms.Form_sanad_ha1a.DataGridView1.Rows(i).Cells(0).Value = DataGridView1.CurrentRow.Cells(0).Value Then
+                        ' Here column 18 of the voucher list is compared with this grid's column 0.
+                        If My.Forms.Form_sanad_ha1a.DataGridView1.Rows(i).Cells(18).Value = DataGridView1.CurrentRow.Cells(0).Value Then
                             My.Forms.Form_sanad_ha1a.DataGridView1.CurrentCell = My.Forms.Form_sanad_ha1a.DataGridView1.Rows(i).Cells(0)
                             Exit For
                         End If
