@@ -9,7 +9,7 @@ Partial Public Class Form_yafte_sanad_kol
     ''' <summary>
     ''' Reads the filters from Form_search_sanad_kol and the account bounds held in the code_*
     ''' fields. It runs one query for the matching voucher lines and shows them in a report dialog.
-    ''' Any exception in building, querying or filling the report ends print with no report shown.
+    ''' Any exception in building, querying or filling the report ends print with a message and no report.
     ''' </summary>
     Sub print()
         Try
@@ -280,7 +280,7 @@ Partial Public Class Form_yafte_sanad_kol
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
