@@ -11,8 +11,8 @@ Partial Class Form_yafte_sanad_kol
     Public Sub data_show(ByVal exil As Boolean, ByVal noe As Integer)
 
         ' Any exception raised here, including CDec on a non-numeric amount or Items.Item on a
-        ' combo with too few entries, ends the method with no message, so the grid and totals keep
-        ' their previous contents.
+        ' combo with too few entries, ends the method with a message showing the error, so the
+        ' grid and totals keep their previous contents.
         Try
             ' Lower account bound, treating (code_g, code_k, code_m, code_t, code_t2) as one
             ' ordered key. The deepest filled level picks the branch, and only that last level is
@@ -61,9 +61,9 @@ Partial Class Form_yafte_sanad_kol
             ' code_m3), built the same way as the account range. Val turns empty or non-numeric
             ' text into 0, and a 0 switches that level off.
             Try
-                ' This deepest branch is chosen from TextBoxX3, t1, t2 and t3 alone, and TextBox9
+                ' This deepest branch is chosen from TextBox9, TextBoxX3, t1, t2 and t3, and TextBox9
                 ' is put into the SQL as given.
-                If Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 And Val(Form_search_sanad_kol.t3.Text) > 0 Then
+                If Val(Form_search_sanad_kol.TextBox9.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 And Val(Form_search_sanad_kol.t3.Text) > 0 Then
                     s_vabaste1 = " and (( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh >" & Val(Form_search_sanad_kol.TextBoxX3.Text) & ") or " & " ( sanad2.code_goroh >" & Val(Form_search_sanad_kol.TextBox9.Text) & ") or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t1.Text) & " and  sanad2.code_m2 > " & Val(Form_search_sanad_kol.t2.Text) & " ) or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 > " & Val(Form_search_sanad_kol.t1.Text) & "  )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t1.Text) & " and  sanad2.code_m2 = " & Val(Form_search_sanad_kol.t2.Text) & " and  sanad2.code_m3 >= " & Val(Form_search_sanad_kol.t3.Text) & " )  ) "
 
                 ElseIf Val(Form_search_sanad_kol.TextBox9.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 Then
@@ -85,7 +85,7 @@ Partial Class Form_yafte_sanad_kol
                     s_vabaste1 = ""
                 End If
                 ' Upper sub-account bound, the mirror of s_vabaste1. Its deepest branch is
-                ' likewise chosen without testing TextBox11.
+                ' chosen without testing TextBox11.
                 If Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 And Val(Form_search_sanad_kol.t6.Text) > 0 Then
                     s_vabaste2 = " and (( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh <" & Val(Form_search_sanad_kol.TextBoxX4.Text) & ") or " & " ( sanad2.code_goroh <" & Val(Form_search_sanad_kol.TextBox11.Text) & ") or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 < " & Val(Form_search_sanad_kol.t5.Text) & " )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 < " & Val(Form_search_sanad_kol.t4.Text) & "  )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 = " & Val(Form_search_sanad_kol.t5.Text) & " and  sanad2.code_m3 <= " & Val(Form_search_sanad_kol.t6.Text) & ")) "
 
@@ -177,11 +177,11 @@ Partial Class Form_yafte_sanad_kol
             ' sabt_g = 1 is checked first, then sabt_m = 1, and anything else falls into the first
             ' state.
             If Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items.Item(1)) Then
-                s9 = " and sanad1.sabt_m <> 1 "
+                s9 = " and sanad1.sabt_m <> 1  and sanad1.sabt_g<>1 "
             ElseIf Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items.Item(2)) Then
                 s9 = " and sanad1.sabt_m = 1  and sanad1.sabt_g<>1"
             ElseIf Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items.Item(3)) Then
-                s9 = " and sanad1.sabt_m=1 and sanad1.sabt_g=1  "
+                s9 = " and sanad1.sabt_g=1  "
             Else
                 s9 = ""
             End If
@@ -241,15 +241,15 @@ Partial Class Form_yafte_sanad_kol
                 If noe = 1 Then
                     ' Layout 1 matches the grid query, but with display headers. For a line with
                     ' code_goroh > 0, the account code is code_h followed by the linked code. The
-                    ' name lookup here has no top(1), so it must match at most one zirgroh_vabaste
-                    ' row, or SQL Server fails the query.
+                    ' name lookup takes top(1) of the matching zirgroh_vabaste rows, as the grid
+                    ' query does.
                     dtexicl = objDbfunctions.FunQry(" SELECT   case when sabt_g='1' then N'قطعی' else case when sabt_m='1' then N'موقت' else  N'پیش نویس' " + _
                    "end end as 'نوع سند' , sanad1.code_s as 'شماره سند' ,sanad1.date_s  as 'تاریخ چک' ,sanad2.r  as 'ردیف' , " + _
                    "case when  sanad2.code_goroh>0 then ltrim(rtrim(sanad2.code_h)) + " + _
                    "(select top(1)  ltrim(rtrim( code_h)) as a  from  code_hasabvabaste where sanad2.salmali=salmali and sanad2.code_dy=code_dy " + _
                    "and  sanad2.code_goroh=code_groh and sanad2.code_zirgoroh=code_m  and   sanad2.code_m1=code_m1 and   " + _
                    "sanad2.code_m2=code_m2  and   sanad2.code_m3=code_m3) else   sanad2.code_h end    as 'کد حساب' ," + _
-                   "case when  sanad2.code_goroh>0 then (select name_m from  zirgroh_vabaste where sanad2.salmali=salmali and " + _
+                   "case when  sanad2.code_goroh>0 then (select top(1) name_m from  zirgroh_vabaste where sanad2.salmali=salmali and " + _
                    "sanad2.code_dy=code_dy and  sanad2.code_goroh=code_groh and sanad2.code_zirgoroh=code_m  and   " + _
                    "sanad2.code_m1=code_m1 and   sanad2.code_m2=code_m2  and   sanad2.code_m3=code_m3) else   (select name_m" + _
                    " from  code_hasab where sanad2.salmali=salmali and sanad2.code_dy=code_dy and  sanad2.code_g=code_g and " + _
@@ -318,11 +318,12 @@ Partial Class Form_yafte_sanad_kol
                     ' practice the query never times out.
                     .CommandTimeout = 10000000
                 End With
-                ' If the fill fails, the yaft_sanad_kol table is not created, and the DataView
-                ' built below has no table to show.
+                ' If the fill fails, the error is passed on to the outer handler, and nothing
+                ' below runs.
                 Try
                     sda.Fill(ds, "yaft_sanad_kol")
                 Catch ex As Exception
+                    Throw
                 End Try
                 With sda.SelectCommand
                     ' The totals query must carry the same fragments as the row query so that the
@@ -381,7 +382,7 @@ Partial Class Form_yafte_sanad_kol
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
