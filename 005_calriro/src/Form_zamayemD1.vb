@@ -38,7 +38,7 @@ Public Class Form_zamayemD1
         For i As Integer = 0 To GridEX1.RowCount - 1
             Dim item As Byte()
             Try
-                item = System.IO.File.ReadAllBytes(buffer + "\temp\" + code + "\" + Trim(dt.Rows(i).Item(3).ToString()) + " - " + Trim(dt.Rows(i).Item(0).ToString()) + "." + Trim(dt.Rows(i).Item(2).ToString()))
+                item = System.IO.File.ReadAllBytes(buffer + "\temp\" + code + "\" + Form_Kh_Daryaft2.t1.Text + " - " + Trim(dt.Rows(i).Item(3).ToString()) + " - " + Trim(dt.Rows(i).Item(0).ToString()) + "." + Trim(dt.Rows(i).Item(2).ToString()))
             Catch ex As Exception
                 Continue For
             End Try
@@ -46,7 +46,7 @@ Public Class Form_zamayemD1
             com.Connection = ClsFunction.setcon()
             com.CommandText = "update daryaftzamayem set name=@name where code_s =@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and id=@id "
             add_keys(com)
-            com.Parameters.AddWithValue("@id", Val(GridEX1.CurrentRow.Cells(2).Value.ToString()))
+            com.Parameters.AddWithValue("@id", Val(dt.Rows(i).Item(3).ToString()))
             com.Parameters.AddWithValue("@name", item)
             Try
                 com.ExecuteNonQuery()
@@ -145,11 +145,11 @@ Public Class Form_zamayemD1
             com.CommandText = "insert into daryaftzamayem ( salmali, code_s, code_a, code_sh, code_b, code_da, code_dy, name, name_file, id, format, size)values( @salmali, @code_s, @code_a, @code_sh, @code_b, @code_da, @code_dy, @name, @name_file, @id, @format, @size)"
             com.Parameters.AddWithValue("@salmali", id_salmali)
             com.Parameters.AddWithValue("@code_s", Val(Form_Kh_Daryaft2.t1.Text))
-            com.Parameters.AddWithValue("@code_a", code_a)
-            com.Parameters.AddWithValue("@code_sh", code_sh)
-            com.Parameters.AddWithValue("@code_b", code_b)
-            com.Parameters.AddWithValue("@code_da", code_da)
-            com.Parameters.AddWithValue("@code_dy", code_dy)
+            com.Parameters.AddWithValue("@code_a", If(code_a, ""))
+            com.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
+            com.Parameters.AddWithValue("@code_b", If(code_b, ""))
+            com.Parameters.AddWithValue("@code_da", If(code_da, ""))
+            com.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
             com.Parameters.AddWithValue("@name", bytes)
             com.Parameters.AddWithValue("@name_file", System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName))
             com.Parameters.AddWithValue("@id", max)
@@ -209,7 +209,7 @@ Public Class Form_zamayemD1
             Try
                 ' Removing the local copy is best effort. The database row is deleted whether or
                 ' not the file exists.
-                Kill(buffer & "\Wallpaper\" & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString()) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString()) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString()))
+                Kill(buffer & "\temp\" & code & "\" & Form_Kh_Daryaft2.t1.Text & " - " & Trim(GridEX1.CurrentRow.Cells(2).Value.ToString()) & " - " & Trim(GridEX1.CurrentRow.Cells(0).Value.ToString()) & "." & Trim(GridEX1.CurrentRow.Cells(1).Value.ToString()))
             Catch ex As Exception
 
             End Try
@@ -238,7 +238,7 @@ Public Class Form_zamayemD1
         Try
             ' Kill with a wildcard raises an error when nothing matches. That is expected on a
             ' first open and is ignored.
-            Kill(System.AppDomain.CurrentDomain.BaseDirectory & "temp\" & code & "\" + code + "\*.*")
+            Kill(buffer & "\temp\" & code & "\*.*")
         Catch ex As Exception
 
         End Try
