@@ -19,14 +19,14 @@ Public Class Form_zamayemS1
         For i As Integer = 0 To GridEX1.RowCount - 1 Step 1
             Dim y As Byte()
             Try
-                y = File.ReadAllBytes(buffer & "\temp\" & code & "\" & code & "\" & Trim(dt.Rows(i).Item(3).ToString()) & " - " & Trim(dt.Rows(i).Item(0).ToString()) & "." & Trim(dt.Rows(i).Item(2).ToString()))
+                y = File.ReadAllBytes(buffer & "\temp\" & code & "\" & Trim(dt.Rows(i).Item(3).ToString()) & " - " & Trim(dt.Rows(i).Item(0).ToString()) & "." & Trim(dt.Rows(i).Item(2).ToString()))
             Catch ex As Exception
                 Continue For
             End Try
             Dim cmd As New SqlCommand
             cmd.Connection = ClsFunction.setconImage()
             cmd.CommandText = "update zamayem set name=@name where  Noe=@Noe  and code_s =@code_s and salmali=@salmali and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy and id=@id "
-            Dim rowId As Double = Val(GridEX1.CurrentRow.Cells.Item(2).Value.ToString())
+            Dim rowId As Double = Val(dt.Rows(i).Item(3).ToString())
             cmd.Parameters.AddWithValue("@name", y)
             cmd.Parameters.AddWithValue("@Noe", Noe)
             cmd.Parameters.AddWithValue("@code_s", Val(code_s))
