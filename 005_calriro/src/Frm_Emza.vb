@@ -108,7 +108,7 @@ Public Class Frm_Emza
                 ' a 358-pixel-wide panel gets height 179.
                 .Height = (img.Height * Panel1.ClientSize.Width) / img.Width
                 .Width = Panel1.ClientSize.Width
-                If Panel1.ClientSize.Height > img.Height Then
+                If .Height > Panel1.ClientSize.Height Then
                     .Width -= SystemInformation.VerticalScrollBarWidth
                 End If
                 .Image = img
@@ -133,7 +133,9 @@ Public Class Frm_Emza
         Dim scr As New TwainHandler
 
         Try
-            IO.File.Delete(System.AppDomain.CurrentDomain.BaseDirectory & "Scan\*.*")
+            For Each f As String In IO.Directory.GetFiles(System.AppDomain.CurrentDomain.BaseDirectory & "Scan")
+                IO.File.Delete(f)
+            Next
 
         Catch ex As Exception
 
@@ -191,9 +193,11 @@ Public Class Frm_Emza
 
             Else
 
-                ' Each slider step away from 50 adds or removes 10 pixels on both sides. A 358 x
-                ' 179 base at value 60 becomes 458 x 279.
-                crobPictureBox.Size = New Size(h_wide + (Slider1.Value - 50) * 10, h_high + (Slider1.Value - 50) * 10)
+                ' Each slider step away from 50 adds or removes 10 pixels of width, and the height
+                ' follows the image's aspect ratio. A 358-wide base for a 1000 x 500 image at value
+                ' 60 becomes 458 x 229.
+                Dim w As Integer = h_wide + (Slider1.Value - 50) * 10
+                crobPictureBox.Size = New Size(w, CInt(w * crobPictureBox.Image.Height / crobPictureBox.Image.Width))
 
             End If
 
@@ -216,10 +220,11 @@ Public Class Frm_Emza
 
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = ClsFunction.setcon()
-            ' This branch matches every row with the date pair, without the amzakonade filter that
-            ' sabt uses.
+            ' This branch matches every row for this signatory name with the date pair, as sabt
+            ' does.
             If alldeh = True Then
-                cmd.CommandText = " update amzakonadegan set  amza=@amza where   date_as =@date_as and date_ta =@date_ta   "
+                cmd.CommandText = " update amzakonadegan set  amza=@amza where amzakonade=@amzakonade and   date_as =@date_as and date_ta =@date_ta   "
+                cmd.Parameters.AddWithValue("@amzakonade", Trim(amzakonade))
                 cmd.Parameters.AddWithValue("@date_as", Trim(date_as))
                 cmd.Parameters.AddWithValue("@date_ta", Trim(date_ta))
             Else
@@ -292,7 +297,7 @@ Public Class Frm_Emza
             Dim bmpMain As New Bitmap(bmpSource)
             ' Save to temporary location
             Try
-                IO.File.Delete(set_data.buffer & "\a.bmp")
+                IO.File.Delete(set_data.buffer & "\a.jpg")
             Catch ex As Exception
 
             End Try
@@ -301,7 +306,11 @@ Public Class Frm_Emza
                 bmpMain.Save(set_data.buffer & "\a.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, "لطفا تصویر مناسب را انتخاب کنید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
+                Exit Sub
+            Finally
+                bmpMain.Dispose()
             End Try
             Dim sContents As Byte()
             Try
@@ -367,6 +376,8 @@ Public Class Frm_Emza
                 ' The start corner is in the picture box's client coordinates.
                 cropX = e.X
                 cropY = e.Y
+                cropWidth = 0
+                cropHeight = 0
 
                 cropPen = New Pen(cropPenColor, cropPenSize)
                 cropPen.DashStyle = Drawing2D.DashStyle.DashDotDot
@@ -396,7 +407,9 @@ Public Class Frm_Emza
                 cropWidth = e.X - cropX
                 cropHeight = e.Y - cropY
 
-                crobPictureBox.CreateGraphics().DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                Using gr As Graphics = crobPictureBox.CreateGraphics()
+                    gr.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                End Using
             End If
         Catch ex As Exception
             If Err.Number = 5 Then Exit Sub
@@ -425,6 +438,8 @@ Public Class Frm_Emza
                 g.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
                 g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                 g.DrawImage(TempBMP, 0, 0, cropRectangle, GraphicsUnit.Pixel)
+                g.Dispose()
+                TempBMP.Dispose()
 
                 PreviewPictureBox.Image = Me.cropBitmap
 
