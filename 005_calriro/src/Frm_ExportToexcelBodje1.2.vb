@@ -139,32 +139,27 @@ Partial Public Class Frm_ExportToexcelBodje1
                         Try
 
                             If Len(Me.FolderBrowserDialog1.SelectedPath) > 3 Then
-                                ' SelectedPath is changed in place, so on later rounds the
-                                ' appended backslash doubles and Replace collapses it back to one.
+                                ' SelectedPath is changed in place, so a backslash is appended
+                                ' only when it does not already end with one.
                                 ' Paths of 3 characters or fewer, such as a drive root, are left
                                 ' as they are.
-                                Me.FolderBrowserDialog1.SelectedPath = (Me.FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                                If Not Me.FolderBrowserDialog1.SelectedPath.EndsWith("\") Then Me.FolderBrowserDialog1.SelectedPath &= "\"
                             End If
                             xlApp.ActiveWorkbook.SaveAs(Me.FolderBrowserDialog1.SelectedPath & Trim(daht.Rows(i).Item(5).ToString).Replace("دهیاری ", "").Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - اصلاحيه خدمات اداري سال " & sal.ToString & ".xlsx")
                         Catch ex As Exception
-                            ' Only a message starting with "Cannot access" marks the run as
-                            ' failed. Any other save exception leaves islabwell True.
-                            If InStr(ex.Message, "Cannot access") = 1 Then
-                                islabwell = False
-                            End If
+                            ' Any save exception marks the run as failed.
+                            islabwell = False
                         End Try
 
                     Else
 
                         Try
                             If Len(Me.FolderBrowserDialog1.SelectedPath) > 3 Then
-                                Me.FolderBrowserDialog1.SelectedPath = (Me.FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                                If Not Me.FolderBrowserDialog1.SelectedPath.EndsWith("\") Then Me.FolderBrowserDialog1.SelectedPath &= "\"
                             End If
                             xlApp.ActiveWorkbook.SaveAs(Me.FolderBrowserDialog1.SelectedPath & Trim(daht.Rows(i).Item(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - اصلاحيه خدمات " & NoeShahr & " سال " & sal.ToString & ".xlsx")
                         Catch ex As Exception
-                            If InStr(ex.Message, "Cannot access") = 1 Then
-                                islabwell = False
-                            End If
+                            islabwell = False
                         End Try
                     End If
                     xlApp.ActiveWorkbook.Close(False)
