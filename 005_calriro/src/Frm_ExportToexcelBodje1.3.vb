@@ -9,9 +9,8 @@ Partial Public Class Frm_ExportToexcelBodje1
     ''' </summary>
     Private Sub R_7A()
         FolderBrowserDialog1.SelectedPath = ""
-        ' Only a save error whose message starts with "Cannot access" sets this to False. Any
-        ' other outcome, including no registered villages or a cancelled dialog, shows the success
-        ' message.
+        ' Any save error sets this to False. Any other outcome, including no registered
+        ' villages or a cancelled dialog, shows the success message.
         Dim pusha As Boolean = True
         Dim m_day As DataTable = New DataTable
         m_day = objDbfunctions.FunQry("SELECT         code_a, code_sh, code_b, code_da, code_dy,name_dy " & _
@@ -39,10 +38,11 @@ Partial Public Class Frm_ExportToexcelBodje1
                     ' The start date is the year plus "/01/01"; for example, a salmali of 1398
                     ' matches shoro '1398/01/01'.
                     dtmlist = objDbfunctions.FunQry("select code from  sal_mali   where shoro='" & set_data.salmali & "/01/01' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
-                    ' If no fiscal year row matches, id_salmali keeps the value from the previous
-                    ' village, or the active one for the first village.
+                    ' If no fiscal year row matches, the village is skipped and no file is written.
                     If dtmlist.Rows.Count > 0 Then
                         set_data.id_salmali = Val(dtmlist.Rows(0).Item(0).ToString)
+                    Else
+                        GoTo ss1
                     End If
 
                     Dim t_hazine_list As DataTable = New DataTable
@@ -170,14 +170,14 @@ Partial Public Class Frm_ExportToexcelBodje1
                         ' Guarantees exactly one trailing separator, even when this runs again for
                         ' later villages. For example, "D:\out" becomes "D:\out\". Roots such as
                         ' "C:\" already end in one.
-                        If Len(FolderBrowserDialog1.SelectedPath) > 3 Then FolderBrowserDialog1.SelectedPath = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                        If Len(FolderBrowserDialog1.SelectedPath) > 3 AndAlso Not FolderBrowserDialog1.SelectedPath.EndsWith("\") Then FolderBrowserDialog1.SelectedPath = FolderBrowserDialog1.SelectedPath & "\"
                         ' Slashes are stripped from the village name so they are not taken as
                         ' folder separators.
                         ExcelApplication1.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & Trim(m_day.Rows(i).Item(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - اصلاحيه عمران " & NoeShahr & " سال " & salmali_paiaani.ToString & ".xlsx")
                     Catch sx As Exception
                         ' A failed save does not stop the loop; the remaining villages are still
                         ' exported.
-                        If InStr(sx.Message, "Cannot access") = 1 Then pusha = False
+                        pusha = False
                     End Try
 
                     ' Closes without prompting, whether or not SaveAs succeeded.
