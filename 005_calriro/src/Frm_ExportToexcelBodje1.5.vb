@@ -47,10 +47,11 @@ Partial Public Class Frm_ExportToexcelBodje1
 
                         sal_mali = objDbfunctions.FunQry("select code from  sal_mali   where shoro='" & set_data.salmali & "/01/01' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'")
 
-                        ' When no year row matches, id_salmali keeps the value it had before this
-                        ' village.
+                        ' When no year row matches, this village is skipped.
                         If sal_mali.Rows.Count > 0 Then
                             set_data.id_salmali = Val(sal_mali.Rows(0)(0).ToString)
+                        Else
+                            GoTo AA
                         End If
 
                         Dim dtTafsili_hasab2 As New DataTable, dtSanad_Group1_2, dtSanad_Group2_2, dtSanad_Group3_2, dtSanad_Group0_2 As DataTable
@@ -269,11 +270,10 @@ ee:
 
                             ' A path longer than 3 characters gets a trailing backslash, so
                             ' "D:\Out" becomes "D:\Out\". A drive root such as "C:\" already ends
-                            ' in one. The Replace collapses the double backslash that would
-                            ' otherwise appear when a folder already has one, and the changed path
-                            ' carries over to later villages.
+                            ' in one. No backslash is added when the path already ends in one, and
+                            ' the changed path carries over to later villages.
                             If Len(FolderBrowserDialog1.SelectedPath) > 3 Then
-                                FolderBrowserDialog1.SelectedPath = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                                If Not FolderBrowserDialog1.SelectedPath.EndsWith("\") Then FolderBrowserDialog1.SelectedPath = FolderBrowserDialog1.SelectedPath & "\"
                             End If
 
                             ' The file name is the village name with the prefix literal and any
@@ -281,9 +281,8 @@ ee:
                             myExcel.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & Trim(dt.Rows(k)(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & R_Name & sal.ToString & ".xlsx")
                         Catch ex As Exception
 
-                            ' IsSaved turns False only when the message begins with "Cannot
-                            ' access". Any other save error leaves it True.
-                            If InStr(ex.Message, "Cannot access", CompareMethod.Text) = 1 Then IsSaved = False
+                            ' Any save error turns IsSaved False.
+                            IsSaved = False
 
                         End Try
 
