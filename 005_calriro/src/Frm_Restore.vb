@@ -103,7 +103,7 @@ Public Class Frm_Restore
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         ' Falls back to the t1 text when no file was picked through the dialog.
         If patch Is Nothing Then
-            patch = Trim(t1.Text)
+            patch = Trim(t1.Text).Substring(0, Trim(t1.Text).LastIndexOf("\") + 1)
         End If
         If Trim(t1.Text) = "" Then
             ShowMessage(1, "لطفا نام فایل را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
