@@ -77,7 +77,7 @@ Public Class Frm_TavizCode
         g2 = 0
         k2 = 0
         m2 = 0
-        t11 = 0
+        t21 = 0
         t22 = 0
         v21 = 0
         v22 = 0
