@@ -60,7 +60,7 @@ Partial Public Class Form_Daftare_Kol11
     Private Sub TextBox7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox7.TextChanged
         ' Assigning Text raises TextChanged again; the second pass finds the same text and stops.
         ' For example, typing 1234567 shows 1,234,567.
-        TextBox7.Text = Format(CDec(Replace(TextBox7.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        If IsNumeric(Replace(TextBox7.Text, ",", "")) Then TextBox7.Text = Format(CDec(Replace(TextBox7.Text, ",", "")), "###,###,###,###,###,###,###,###")
         ' Rewriting Text puts the caret at the start, so it is moved back to the end to keep
         ' typing natural.
         TextBox7.SelectionStart = Len(TextBox7.Text)
@@ -69,7 +69,7 @@ Partial Public Class Form_Daftare_Kol11
         TextBox8.Text = TextBox7.Text
     End Sub
     Private Sub TextBox8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox8.TextChanged
-        TextBox8.Text = Format(CDec(Replace(TextBox8.Text, ",", "")), "###,###,###,###,###,###,###,###")
+        If IsNumeric(Replace(TextBox8.Text, ",", "")) Then TextBox8.Text = Format(CDec(Replace(TextBox8.Text, ",", "")), "###,###,###,###,###,###,###,###")
         TextBox8.SelectionStart = Len(TextBox8.Text)
     End Sub
     Private Sub Form_Daftare_Kol_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
