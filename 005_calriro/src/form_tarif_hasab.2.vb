@@ -51,6 +51,7 @@ Partial Public Class Form_tarif_hasab
                 If dtr_modul.Rows.Count > 0 And dtr_code_m_vabaste.Rows.Count = 0 Then
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
                 End If
             End If
             If TabControl1.SelectedTab.Name = "TabItem5" Then
@@ -71,6 +72,7 @@ Partial Public Class Form_tarif_hasab
                 If dtr_modul.Rows.Count > 0 And dtr_code_m_vabaste.Rows.Count = 0 Then
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
                 End If
             End If
             ''----------------
@@ -92,6 +94,7 @@ Partial Public Class Form_tarif_hasab
                 If dtr_modul.Rows.Count > 0 And dtr_code_m_vabaste.Rows.Count = 0 Then
                     Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " در سیستم حقوق دستمزد استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBoxX1.Focus()
+                    Exit Sub
                 End If
             End If
             ''-----------------------
@@ -103,6 +106,7 @@ Partial Public Class Form_tarif_hasab
             '-------------------
             If ((set_narmafzar.NoeMali = 1) Or (set_narmafzar.NoeMali = 0 And set_narmafzar.SystemB = True)) And set_data.salmali >= 1399 Then
                 salmali = " and salmali='" & set_data.id_salmali & "' "
+                dtr_sanad2 = objDbfunctions.FunQry("select code_h from sanad2 where code_k='" & code_k & "'" & salmali & " and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "' " & " and " & "  code_t2='" & code_t2 & "' " & " and code_a='" & set_data.code_a & "' " & " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_goroh='0' and code_h not in (select code_h from sanad2 where code_k='" & code_k & "'" & salmali & " and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "' " & " and " & "  code_t2='" & code_t2 & "' " & " and code_a='" & set_data.code_a & "' " & " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_goroh<>'0')", ClsFunction.DataType.DataTable)
             Else
                 If code_g = CodeGDaramad Or code_g = CodeGHazine Then
                     dtr_sanad2 = objDbfunctions.FunQry("select code_h from sanad2 where code_k='" & code_k & "' " & " and salmali='" & set_data.id_salmali & "' " & " and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "' " & " and " & "  code_t2='" & code_t2 & "' " & " and code_a='" & set_data.code_a & "' " & " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_goroh='0' and code_h not in (select code_h from sanad2 where code_k='" & code_k & "'" & " and salmali='" & set_data.id_salmali & "' " & "  and code_g='" & code_g & "' and code_m='" & code_m & "' and code_t ='" & code_t & "' " & " and " & "  code_t2='" & code_t2 & "' " & " and code_a='" & set_data.code_a & "' " & " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_goroh<>'0')", ClsFunction.DataType.DataTable)
@@ -223,6 +227,7 @@ Partial Public Class Form_tarif_hasab
                     bulkCopy.BatchSize = 1000
                     Try : bulkCopy.WriteToServer(dt_ertebat_groh_vabaste)
                     Catch ex As Exception
+                        Throw
                     End Try
                 End Using
             End If
@@ -270,6 +275,7 @@ Partial Public Class Form_tarif_hasab
             TextBoxX1.Text = code_text
             Form_tarif_hasab_Ertebat_Vabaste.Dispose()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
