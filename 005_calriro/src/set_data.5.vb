@@ -127,6 +127,7 @@ Partial Public Class set_data
                         End If
 
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                     End Try
 
@@ -298,6 +299,7 @@ Partial Public Class set_data
                             cmd_sh1_hazinejari11.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                     End Try
 
