@@ -160,11 +160,11 @@ Partial Public Class set_data
         Try
 
             ' ShowDialog blocks until the form closes. Any exception raised while it is shown is
-            ' discarded silently.
+            ' reported to the user in a message box.
             SFrm_salmali.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 End Class
