@@ -78,7 +78,7 @@ Partial Public Class Form_DarkhastAsAnbar
 
                 End If
 
-                If DataGridView1.CurrentCell.ColumnIndex = 4 And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) = 0 Then
+                If DataGridView1.CurrentCell.ColumnIndex = 4 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(4).Value)) = 0 Then
                     ' j and k mark the quantity cell left at zero so that KeyUp can return the
                     ' cursor to it.
                     j = DataGridView1.CurrentCell.RowIndex
@@ -86,7 +86,7 @@ Partial Public Class Form_DarkhastAsAnbar
                     Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                 End If
-                If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+                If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) = 0 Then
                     j = DataGridView1.CurrentCell.RowIndex
                     k = DataGridView1.CurrentCell.ColumnIndex
                 End If
