@@ -22,7 +22,7 @@ Partial Public Class Form_DarkhastAsAnbar
             S = "0" & S
         Next I
         For I = 1 To Int(L / 3 + 0.99)
-            Groups(4 - I + 1) = Val(Mid(S, 3 * (4 - I) + 1, 3))
+            Groups(5 - I) = Val(Mid(S, 3 * (5 - I) + 1, 3))
         Next I
         ' SW becomes true once a group has been written, so " و " goes only between groups and
         ' never before the first one.
@@ -30,7 +30,7 @@ Partial Public Class Form_DarkhastAsAnbar
         S = ""
         For I = 0 To 4
             If Groups(I) <> 0 Then
-                Select Case I - 1
+                Select Case I
                     Case 0
                         S = S & Three(Groups(I)) & " تريليون"
                         SW = True
@@ -305,7 +305,7 @@ Partial Public Class Form_DarkhastAsAnbar
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
