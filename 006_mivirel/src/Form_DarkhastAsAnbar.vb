@@ -329,9 +329,9 @@ Partial Public Class Form_DarkhastAsAnbar
     End Function
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' Columns 6 and 7 are forced to non-negative numbers. Val reads "-12abc" as -12, so it is
+        ' Columns 4 and 6 are forced to non-negative numbers. Val reads "-12abc" as -12, so it is
         ' stored as 12.
-        If Me.DataGridView1.CurrentCell.ColumnIndex = 6 Or Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
+        If Me.DataGridView1.CurrentCell.ColumnIndex = 4 Or Me.DataGridView1.CurrentCell.ColumnIndex = 6 Then
             Try
                 Me.DataGridView1.CurrentCell.Value = Math.Abs(Val(Me.DataGridView1.CurrentCell.Value.ToString))
             Catch ex As Exception
@@ -349,7 +349,7 @@ Partial Public Class Form_DarkhastAsAnbar
         End If
 
         ' A zero or blank quantity only raises a warning. The edit is still saved below.
-        If (Me.DataGridView1.CurrentCell.ColumnIndex = 4) And (Val(Me.DataGridView1.CurrentRow.Cells(4).Value.ToString) = 0) Then
+        If (Me.DataGridView1.CurrentCell.ColumnIndex = 4) AndAlso (Val(Convert.ToString(Me.DataGridView1.CurrentRow.Cells(4).Value)) = 0) Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
