@@ -107,8 +107,8 @@ Partial Public Class Form_DarkhastKar1
         My.Forms.Form_gozaresh.ShowDialog()
     End Sub
     ''' <summary>
-    ''' Layout for the municipality checked second in ToolStripButton3_Click. The second and third
-    ''' signature slots are both read with the same role value.
+    ''' Layout for the municipality checked second in ToolStripButton3_Click. The third
+    ''' signature slot is read with the procurement role value.
     ''' </summary>
     Private Sub printzenvaza()
         Dim Date1 As String
@@ -154,7 +154,7 @@ Partial Public Class Form_DarkhastKar1
             samatdoom = Trim(DT.Rows(0).Item(0).ToString())
             nameDoom = Trim(DT.Rows(0).Item(1).ToString())
         End If
-        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'دوم' " & _
+        DT = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" + Date1 + "' and date_ta>='" + Date1 + "' and amzakonade=N'تدارکات' " & _
                     " and code_a='0' " & _
                     " and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' " & _
                                          " ", ClsFunction.DataType.DataTable)
