@@ -49,11 +49,11 @@ Partial Public Class Form_DarkhastKharid1
             .Parameters.AddWithValue("@v21", code_v2)
             .Parameters.AddWithValue("@foroshandeh", Trim(ttt1.Text))
             .Parameters.AddWithValue("@foroshandehadress", Trim(ttt2.Text))
-            ' Any failure of the update is ignored, so the user gets no message when the header is
-            ' not saved.
+            ' Any failure of the update is shown to the user, and the header is not saved.
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End With
     End Sub
@@ -132,6 +132,8 @@ Partial Public Class Form_DarkhastKharid1
                     .ExecuteNonQuery()
                 End With
             End If
+        Catch ex As SqlClient.SqlException
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Catch ex As Exception
         End Try
     End Sub
@@ -222,7 +224,7 @@ Partial Public Class Form_DarkhastKharid1
     Private Sub DataGridView1_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         ' Keeps the numeric value of columns 4, 5 and 7 as it was before editing.
         If Me.DataGridView1.CurrentCell.ColumnIndex = 4 Or Me.DataGridView1.CurrentCell.ColumnIndex = 5 Or Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
-            mab = Val(DataGridView1.CurrentCell.Value.ToString)
+            mab = Val(Convert.ToString(DataGridView1.CurrentCell.Value))
         End If
     End Sub
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
@@ -288,6 +290,7 @@ Partial Public Class Form_DarkhastKharid1
             End If
             ds = Nothing
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 End Class
