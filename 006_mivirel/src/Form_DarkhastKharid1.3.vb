@@ -102,7 +102,7 @@ Partial Public Class Form_DarkhastKharid1
 
         ' Val returns a Double, and False compares as 0. So an empty, zero or non-numeric quantity
         ' shows the message but leaves the cell as it is.
-        If DataGridView1.CurrentCell.ColumnIndex = 4 And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString()) = False Then
+        If DataGridView1.CurrentCell.ColumnIndex = 4 AndAlso Val(DataGridView1.CurrentRow.Cells(4).Value.ToString()) = False Then
 
 
             j = DataGridView1.CurrentCell.RowIndex
@@ -112,7 +112,7 @@ Partial Public Class Form_DarkhastKharid1
 
 
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(5).Value.ToString()) = False Then
+        If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(DataGridView1.CurrentRow.Cells(5).Value.ToString()) = False Then
 
 
             j = DataGridView1.CurrentCell.RowIndex
@@ -147,9 +147,11 @@ Partial Public Class Form_DarkhastKharid1
         End Try
 
         ' t10 still holds the total shown after the previous edit, because it is refreshed only at
-        ' the end of this handler. If that total is longer than 12 characters without commas, the
-        ' current cell and column 7 are set to 0.
-        If Len(Trim(Replace(t10.Text, ",", ""))) > 12 Then
+        ' the end of this handler. The new total is worked out from it by swapping this row's old
+        ' amount in column 6 for the amount from columns 4 and 5. If that total is longer than 12
+        ' digits, the current cell and column 7 are set to 0.
+        Dim jamKol As Double = Val(Replace(t10.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(4).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)), 4))
+        If Len(Trim(Format(Math.Round(jamKol), "0"))) > 12 Then
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, _
             MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
@@ -221,7 +223,9 @@ Partial Public Class Form_DarkhastKharid1
             Dt = objDbfunctions.FunQry("SELECT name_m  FROM  " & set_data.databaseName & ".dbo.zirgroh_vabaste  where   code_groh=" & Val(DataGridView1.CurrentRow.Cells(20).Value.ToString()) & " and code_m=" & Val(DataGridView1.CurrentRow.Cells(21).Value.ToString()) & "  and code_m1=" & Val(DataGridView1.CurrentRow.Cells(43).Value.ToString()) & "  and code_m2=" & Val(DataGridView1.CurrentRow.Cells(44).Value.ToString()) & "   and code_m3=" & Val(DataGridView1.CurrentRow.Cells(45).Value.ToString()) & "  and salmali='" & Replace(codesalmali, "'", "''") & "'  ", ClsFunction.DataType.DataTable)
 
             If Dt.Rows.Count > 0 Then
-                ta1.Text = ta1.Text.Trim & " _ " & Trim(Dt.Rows(0).Item(0).ToString())
+                If Trim(Dt.Rows(0).Item(0).ToString()) <> "" Then
+                    ta1.Text = ta1.Text.Trim & " _ " & Trim(Dt.Rows(0).Item(0).ToString())
+                End If
 
 
             End If
