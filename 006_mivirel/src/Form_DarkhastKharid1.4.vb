@@ -114,12 +114,12 @@ Partial Public Class Form_DarkhastKharid1
                     ' The positions of the cell that failed the check are kept in j and k. Only a
                     ' zero quantity in column 4 shows a message. For column 5 with a zero in
                     ' column 6, the position is recorded without a message.
-                    If DataGridView1.CurrentCell.ColumnIndex = 4 And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) = 0 Then
+                    If DataGridView1.CurrentCell.ColumnIndex = 4 AndAlso Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) = 0 Then
                         j = DataGridView1.CurrentCell.RowIndex
                         k = DataGridView1.CurrentCell.ColumnIndex
                         Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End If
-                    If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+                    If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
                         j = DataGridView1.CurrentCell.RowIndex
                         k = DataGridView1.CurrentCell.ColumnIndex
                     End If
@@ -176,6 +176,7 @@ Partial Public Class Form_DarkhastKharid1
                         frm_ent.noe = 111
                         frm_ent.NoeُShart = " and  code_g=8   "
                         frm_ent.ShowDialog()
+                        frm_ent.Dispose()
                         If set_data.code_g > 0 Then
                             ' Column 7 writes its seven codes (g, k, m, t1, t2, v1, v2) to cells
                             ' 15 to 21 and m1 to m3 to cells 43 to 45. Each picker column owns its
@@ -222,6 +223,7 @@ Partial Public Class Form_DarkhastKharid1
                         ' The codes go to cells 22 to 28 and 46 to 48.
                         frm_ent.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
                         frm_ent.ShowDialog()
+                        frm_ent.Dispose()
                         If set_data.code_g > 0 Then
                             DataGridView1.CurrentCell.Value = set_data.code_h
                             DataGridView1.CurrentRow.Cells(22).Value = set_data.code_g
@@ -268,6 +270,7 @@ Partial Public Class Form_DarkhastKharid1
                             frm_ent.noe = 113
                             frm_ent.NoeُShart = " and  code_g=9   "
                             frm_ent.ShowDialog()
+                            frm_ent.Dispose()
                             If set_data.code_g > 0 Then
                                 ' Column 9 fills cells 29 to 35 and 49 to 51.
                                 DataGridView1.CurrentCell.Value = set_data.code_h
@@ -313,6 +316,7 @@ Partial Public Class Form_DarkhastKharid1
                             frm_ent.noe = 114
                             frm_ent.NoeُShart = " and  code_g=9   "
                             frm_ent.ShowDialog()
+                            frm_ent.Dispose()
                             If set_data.code_g > 0 Then
                                 ' Column 10 fills cells 36 to 42 and 52 to 54, with the same
                                 ' code_g=9 filter as column 9.
