@@ -53,11 +53,6 @@ Partial Public Class Form_DarkhastKharid1
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
 
 
                     ' A null cell value makes ToString throw; this inner Try then skips the rest
@@ -268,22 +263,30 @@ Partial Public Class Form_DarkhastKharid1
 
                             End If
                         End If
-                    Catch ex As Exception
+                    Catch ex As NullReferenceException
 
+                    Catch ex As Exception
+                        Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ")
                     End Try
 
                 End If
 
             End If
 
+            If e.KeyCode = Keys.Tab And DataGridView1.Rows.Count > 0 Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
+            End If
+
             If DataGridView1.DisplayedRowCount(True) > 0 Then
 
             End If
         Catch ex As Exception
-
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ")
         End Try
-        ' Focus returns to the form after every key release, whether or not an error was
-        ' swallowed.
+        ' Focus returns to the form after every key release, whether or not an error
+        ' occurred.
         Me.Focus()
     End Sub
     Private Sub sabt_a()
@@ -335,10 +338,6 @@ Partial Public Class Form_DarkhastKharid1
                 ' sabt1 runs before the field checks, so its effects happen even when a check
                 ' below fails.
                 sabt1()
-                If Trim(t6.Text) = "" Then
-                    Call Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ")
-                    Exit Sub
-                End If
                 If Trim(tt2.Text) = "" Then
                     Call Pmsgbox.ShowMessage(1, "لطفا محل پرداخت را انتخاب نمایید", "خطا ")
                     tt1.Focus()
@@ -352,6 +351,10 @@ Partial Public Class Form_DarkhastKharid1
                 If Trim(t6.Text) = "" Then
                     Call Pmsgbox.ShowMessage(1, "لطفا مصرف کننده را انتخاب نمایید", "خطا ")
                     t6.Focus()
+                    Exit Sub
+                End If
+                If Trim(t6.Text) = "" Then
+                    Call Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ")
                     Exit Sub
                 End If
                 Dim dtt As New DataTable()
