@@ -252,6 +252,7 @@ Partial Public Class Form_DarkhastKharid1
         Next I
         ' This is the group count rounded up; 7 digits gives Int(7/3 + 0.99) = 3.
         Len2 = Int(Len1 / 3 + 0.99)
+        If Len2 > 4 Then Len2 = 4
         For I = 1 To Len2
             ' Only the thousands group and above are read here; the last three digits never reach
             ' the output, so callers pass them separately to Three. For 1234000, "234" becomes
@@ -422,6 +423,9 @@ Partial Public Class Form_DarkhastKharid1
 
         form_gozaresh.CrystalReportViewer1.ReportSource = re
         form_gozaresh.ShowDialog()
+        form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        re.Close()
+        re.Dispose()
 
 
     End Sub
