@@ -112,7 +112,7 @@ Partial Public Class Form_DarkhastKharid1
             End Try
 
             ' These calls have no Try of their own. If one fails, the outer Catch ends the print
-            ' with no message.
+            ' with an error message.
             report.SetParameterValue("Darkhatkonande", t4.Text.Trim)
             report.SetParameterValue("Masraf", t6.Text.Trim)
             report.SetParameterValue("TadadAshar", TadadAshar)
@@ -122,7 +122,7 @@ Partial Public Class Form_DarkhastKharid1
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub print()
@@ -214,7 +214,7 @@ Partial Public Class Form_DarkhastKharid1
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
