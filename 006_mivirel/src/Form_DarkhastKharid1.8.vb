@@ -78,6 +78,8 @@ Partial Public Class Form_DarkhastKharid1
                         dbcmd1.Parameters.AddWithValue("@oldr", CStr(r))
 
                         dbcmd1.ExecuteNonQuery()
+                        dbcmd1.CommandText = " update g_anbar2 set rKh=@r  where  code_gKh=@code_g and salmaliKh=@salmali and rKh=@oldr"
+                        dbcmd1.ExecuteNonQuery()
 
 
                     Next
