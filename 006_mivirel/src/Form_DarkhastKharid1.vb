@@ -72,8 +72,8 @@ Partial Public Class Form_DarkhastKharid1
             ' The insert runs outside the Try, so a failure here propagates and no copy or refresh
             ' follows.
             rst0.ExecuteNonQuery()
-            ' Errors in the copy are discarded. The new line then keeps the header account codes
-            ' and zero quantity and amount.
+            ' Errors in the copy are reported to the user. The new line then keeps the header
+            ' account codes and zero quantity and amount.
             Try
                 If CopyHD = True Then
                     Dim rst11 As New SqlCommand
@@ -148,6 +148,7 @@ Partial Public Class Form_DarkhastKharid1
                     End With
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
             db_show()
@@ -182,10 +183,10 @@ Partial Public Class Form_DarkhastKharid1
 
                     End With
                 Next
+            End If
                 dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator, g1, k1, m1, t11, t21, v11, v21,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & modPublic.codesalmali & "'  ", ClsFunction.DataType.DataTable)
-                ' Header fields, account codes and the grid are loaded only when the request has
-                ' at least one line. With no lines they keep their previous contents, and only the
-                ' totals below are refreshed.
+                ' Header fields, account codes and the grid are loaded whenever the request's
+                ' header row is found, whether or not it has lines yet.
                 If dt.Rows.Count > 0 Then
                     t2.Text = Trim(dt.Rows(0)(0).ToString)
                     th.Text = Trim(dt.Rows(0)("DateHavale").ToString)
@@ -225,9 +226,8 @@ Partial Public Class Form_DarkhastKharid1
                     End If
                     db_show()
                 End If
-            End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Try
             t9.Text = Math.Round(objDbfunctions.FunQry("SELECT sum(tadad) FROM  Darkhastkharid where  code_g='" & Val(t1.Text) & "' and salmali='" & modPublic.codesalmali & "' ", ClsFunction.DataType.Desimal), 2)
