@@ -176,12 +176,12 @@ Partial Public Class Form_DarkhastKharid2
         If Me.DataGridView1.CurrentCell.ColumnIndex = 3 Then
             Call test_code_kala()
         End If
-        If Me.DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+        If Me.DataGridView1.CurrentCell.ColumnIndex = 6 AndAlso Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
             Me.j = Me.DataGridView1.CurrentCell.RowIndex
             Me.k = Me.DataGridView1.CurrentCell.ColumnIndex
             Call ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
-        If Me.DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
+        If Me.DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
             Me.j = Me.DataGridView1.CurrentCell.RowIndex
             Me.k = Me.DataGridView1.CurrentCell.ColumnIndex
             Call ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -366,12 +366,12 @@ Partial Public Class Form_DarkhastKharid2
                     If Me.DataGridView1.CurrentCell.ColumnIndex = 3 Then
                         Call test_code_kala1()
                     End If
-                    If Me.DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+                    If Me.DataGridView1.CurrentCell.ColumnIndex = 6 AndAlso Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
                         Me.j = Me.DataGridView1.CurrentCell.RowIndex
                         Me.k = Me.DataGridView1.CurrentCell.ColumnIndex
                         Call ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End If
-                    If Me.DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
+                    If Me.DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
                         Me.j = Me.DataGridView1.CurrentCell.RowIndex
                         Me.k = Me.DataGridView1.CurrentCell.ColumnIndex
 
@@ -479,16 +479,16 @@ Partial Public Class Form_DarkhastKharid2
 
                         Me.j = -1
                     End If
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        ' Tab hands focus to the save button on the navigator.
-                        ActiveControl = Me.BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
 
                 End If
             End If
             If Me.DataGridView1.DisplayedRowCount(True) > 0 Then
+                If e.KeyCode = Keys.Tab Then
+                    DataGridView1.CurrentCell.Selected = False
+                    ' Tab hands focus to the save button on the navigator.
+                    ActiveControl = Me.BindingNavigator1
+                    SaveToolStripButton.Select()
+                End If
             End If
 
         Catch ex As Exception
