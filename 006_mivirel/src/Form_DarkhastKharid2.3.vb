@@ -86,6 +86,13 @@ Partial Public Class Form_DarkhastKharid2
             ' deleted.
             e = objDbfunctions.FunQry(q1, ClsFunction.DataType.DataTable)
             If e.Rows.Count > 0 Then
+                Dim k As DataTable
+                k = FillTable(" select * from  Darkhastkharid2 where  code_g=@p0 and  " & _
+                   "  code_k<>0 and tadad<>0  and salmali=@p1", Val(t1.Text), If(codesalmali, ""))
+                If k.Rows.Count = 0 Then
+                    Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
                 If Pmsgbox.ShowMessage(1, "اطلاعات ناقص می باشد در صورت ثبت سطرهای ناقص حذف خواهد شد آیا ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
