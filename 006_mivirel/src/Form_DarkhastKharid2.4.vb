@@ -144,8 +144,8 @@ Partial Public Class Form_DarkhastKharid2
     ''' Signed layout. Like prints, but it also looks up who signs for the request date.
     ''' </summary>
     Private Sub printPelrotra()
-        ' The empty Catch ends the print with no message on any failure, including errors raised
-        ' inside prints.
+        ' The Catch ends the print and shows the error message on any failure, including errors
+        ' raised inside prints.
         Try
             ' An unsaved request (TextBox10 below 1) shows a message and prints nothing.
             If Val(TextBox10.Text) < 1 Then
@@ -244,7 +244,7 @@ Partial Public Class Form_DarkhastKharid2
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -345,7 +345,7 @@ Partial Public Class Form_DarkhastKharid2
                 Form_gozaresh.ShowDialog()
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
 
