@@ -108,6 +108,7 @@ Partial Public Class Form_DarkhastKharid2
                     CmdAdd.Parameters.AddWithValue("@salmali", codesalmali)
                     CmdAdd.ExecuteNonQuery()
                 Next
+            End If
 
                 dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & salmaliText & "'  ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
@@ -131,7 +132,6 @@ Partial Public Class Form_DarkhastKharid2
                     ' Rows are only shown when a header row exists for this code.
                     db_show()
                 End If
-            End If
         Catch ex As Exception
         End Try
 
@@ -359,9 +359,9 @@ Partial Public Class Form_DarkhastKharid2
             mojodi = mojodi & "+(  SELECT     case when   SUM(tadad) is not null then SUM(tadad) else 0 end AS tadad  FROM   kardaks_kala  where salmali=" & Val(Form_main.TextBox5.Text) & "  and code_k_g=a.code_k_g and  code_k_k=a.code_k_k and Expr2='4' and date<='" & tarikh & "' )"
             mojodi = mojodi & "-(  SELECT     case when   SUM(tadad) is not null then SUM(tadad) else 0 end AS tadad  FROM   kardaks_kala  where salmali=" & Val(Form_main.TextBox5.Text) & "  and code_k_g=a.code_k_g and  code_k_k=a.code_k_k and Expr2='8'  and date<='" & tarikh & "')"
 
-            ' The item is read from cells 8 and 9. The outer query returns the same value once per
+            ' The item is read from cells 10 and 11. The outer query returns the same value once per
             ' movement row, and only the first row is used.
-            dt2 = objDbfunctions.FunQry(" SELECT  ( " & mojodi & ") AS tadad FROM kardaks_kala as a where     salmali=" & Val(Form_main.TextBox5.Text).ToString & "  and code_k_g='" & Val(DataGridView1.CurrentRow.Cells(8).Value.ToString).ToString & "' and code_k_k='" & Val(DataGridView1.CurrentRow.Cells(9).Value.ToString).ToString & "' and date<='" & tarikh & "'", ClsFunction.DataType.DataTable)
+            dt2 = objDbfunctions.FunQry(" SELECT  ( " & mojodi & ") AS tadad FROM kardaks_kala as a where     salmali=" & Val(Form_main.TextBox5.Text).ToString & "  and code_k_g='" & Val(DataGridView1.CurrentRow.Cells(10).Value.ToString).ToString & "' and code_k_k='" & Val(DataGridView1.CurrentRow.Cells(11).Value.ToString).ToString & "' and date<='" & tarikh & "'", ClsFunction.DataType.DataTable)
             If dt2.Rows.Count > 0 Then
                 t8.Text = Val(dt2.Rows(0)(0).ToString)
             Else
