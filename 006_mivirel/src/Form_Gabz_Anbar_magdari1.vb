@@ -120,8 +120,12 @@ Partial Public Class Form_Gabz_Anbar_magdari1
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
