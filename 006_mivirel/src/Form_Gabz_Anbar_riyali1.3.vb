@@ -212,9 +212,9 @@ Partial Public Class Form_Gabz_Anbar_riyali1
         Catch ex As Exception
 
         End Try
-        ' This reads the total amount shown before this edit, because TextBox4 is refreshed only
-        ' further down. Commas are stripped so that only the digits are counted.
-        If Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
+        ' This starts from the total amount shown before this edit, because TextBox4 is refreshed only
+        ' further down, and swaps this row's previous line total for its new one. Commas are stripped first.
+        If Math.Abs(Val(Replace(TextBox4.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(8).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)), 4))) > 999999999999 Then
 
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
