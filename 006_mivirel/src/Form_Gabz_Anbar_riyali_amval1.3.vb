@@ -337,7 +337,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
     End Sub
 
     Private Sub printOsko()
-        ' Any exception, including one raised inside prints, ends the print without a message.
+        ' Any exception, including one raised inside prints, ends the print and shows its message.
         Try
             'مشاهدات بارگیری انبار ریالی اسکناس-------------
             Dim mab As String
@@ -443,7 +443,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
