@@ -120,6 +120,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
@@ -247,9 +248,9 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
 
                     Dim cmd_del As New SqlClient.SqlCommand
                     cmd_del.Connection = Form_voroda.con
-                    ' The deleted row is matched on r, code_g and code_a, along with the
+                    ' The deleted row is matched on noe 'b', r, code_g and code_a, along with the
                     ' shartsalmalideh condition.
-                    cmd_del.CommandText = " delete from g_anbar2 where r='" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString()) & "'and code_g='" & Val(TextBox1.Text) & "' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " "
+                    cmd_del.CommandText = " delete from g_anbar2 where noe='b' and r='" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString()) & "'and code_g='" & Val(TextBox1.Text) & "' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " "
                     cmd_del.CommandType = CommandType.Text
                     cmd_del.ExecuteNonQuery()
                     Dim da_show As New SqlClient.SqlDataAdapter
