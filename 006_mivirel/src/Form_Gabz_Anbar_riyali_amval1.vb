@@ -302,13 +302,13 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
 
                 End If
+            End If
+            If e.KeyCode = Keys.Tab Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
             End If
             ' check_tadad runs after every key release while any row is visible, not only after
             ' Enter.
