@@ -41,7 +41,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
             com1.Parameters.AddWithValue("@code_m_k", Trim(Me.DataGridView1.CurrentRow.Cells(13).Value.ToString))
             com1.Parameters.AddWithValue("@sh_darkhast", Val(Me.DataGridView1.CurrentRow.Cells(5).Value.ToString))
             com1.Parameters.AddWithValue("@sh_amval", Val(Me.DataGridView1.CurrentRow.Cells(6).Value.ToString))
-            com1.Parameters.AddWithValue("@havale_moshatgim", Me.DataGridView1.CurrentRow.Cells(7).Value)
+            com1.Parameters.AddWithValue("@havale_moshatgim", If(Me.DataGridView1.CurrentRow.Cells(7).Value, DBNull.Value))
             ' noe is also a filter in the WHERE clause, so writing 'b' keeps the updated line
             ' inside the same filter.
             com1.Parameters.AddWithValue("@noe", "b")
@@ -149,7 +149,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
     ''' </summary>
     Private Sub DataGridView1_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         If Me.DataGridView1.CurrentCell.ColumnIndex = 6 Or Me.DataGridView1.CurrentCell.ColumnIndex = 7 Or Me.DataGridView1.CurrentCell.ColumnIndex = 9 Then
-            mab = Val(Me.DataGridView1.CurrentCell.Value.ToString)
+            mab = Val(Convert.ToString(Me.DataGridView1.CurrentCell.Value))
         End If
     End Sub
 
