@@ -34,17 +34,17 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         End If
         ' j and k keep the row and column of the last cell that failed a check. The message does
         ' not stop the rest of the handler.
-        If DataGridView1.CurrentCell.ColumnIndex = 9 And Val(DataGridView1.CurrentRow.Cells(9).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 9 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 10 And Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 10 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا شماره درخواست را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -94,7 +94,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
             End If
         Catch ex As Exception
         End Try
-        If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentCell.Value.ToString) > 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 6 AndAlso Val(Convert.ToString(DataGridView1.CurrentCell.Value)) > 0 Then
             Dim dt1, dt2, dt3 As New DataTable
             ' When any sabt_asnad row has VabasteShAmval = '1', asset numbers need only be unique
             ' within the code in column 12; otherwise they must be unique across all assets.
@@ -111,6 +111,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
             If dt1.Rows.Count > 0 Or dt2.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "شماره اموال تکراری می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Me.DataGridView1.CancelEdit()
+                DataGridView1.CurrentCell.Value = mab
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
             End If
@@ -119,7 +120,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         ' rounded to a whole number with Math.Round's default round-half-to-even (2.5 × 3 = 7.5
         ' gives 8; 2.5 × 1 = 2.5 gives 2). It is set before sabt2 so the row already holds it when
         ' sabt2 runs.
-        DataGridView1.CurrentRow.Cells(11).Value = Math.Round(Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString), 4) * Math.Round(Val(DataGridView1.CurrentRow.Cells(10).Value.ToString), 4))
+        DataGridView1.CurrentRow.Cells(11).Value = Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)), 4))
         Call sabt2()
         Try
             ' shartsalmalideh is placed directly before "code_a=", so it must be empty or end with
