@@ -152,6 +152,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
                     set_data.code_v1 = 0
                     set_data.code_v2 = 0
                     frm.noe = 0
+                    frm.Dispose()
                 End If
 
                 'vabaste
@@ -256,6 +257,10 @@ Public Sub enter_moshkhat()
                 ListBox4.Text = ""
             End If
         Catch ex As Exception
+            ListBox1.Text = ""
+            ListBox2.Text = ""
+            ListBox3.Text = ""
+            ListBox4.Text = ""
 
         End Try
 
