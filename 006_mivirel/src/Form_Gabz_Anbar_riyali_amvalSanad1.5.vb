@@ -92,8 +92,8 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
                     Sqlc1.Parameters.AddWithValue("@code_h", code_h)
                     Sqlc1.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
                     ' Numbering follows the grid index, so unticked rows leave gaps. With r1 = 1,
-                    ' grid rows 0 and 2 get r = 2 and r = 4.
-                    Sqlc1.Parameters.AddWithValue("@r", i + 1 + r1)
+                    ' grid rows 0 and 2 get r = 1 and r = 3.
+                    Sqlc1.Parameters.AddWithValue("@r", i + r1)
                     Sqlc1.Parameters.AddWithValue("@code_k_k", Val(DataGridView1.Rows(i).Cells(12).Value.ToString))
                     Sqlc1.Parameters.AddWithValue("@code_m_k", Val(DataGridView1.Rows(i).Cells(13).Value.ToString))
                     Sqlc1.Parameters.AddWithValue("@code_h_k", Val(DataGridView1.Rows(i).Cells(3).Value.ToString))
@@ -127,7 +127,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
                         Sqlc1.ExecuteNonQuery()
 
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
                 End If
 
