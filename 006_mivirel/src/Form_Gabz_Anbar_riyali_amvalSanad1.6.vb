@@ -281,9 +281,9 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
             Pmsgbox.ShowMessage(1, "کد " & TextBox1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         Else
-            ' Val gives 0 for empty or non-numeric text, so those count as unposted; "-1" is not 0
-            ' and takes the posted branch here.
-            If Val(TextBox10.Text) = 0 Then
+            ' Val gives 0 for empty or non-numeric text, so those count as unposted; "-1" also
+            ' counts as unposted, as in b_sabt.
+            If Val(TextBox10.Text) = 0 Or Trim(TextBox10.Text) = "-1" Then
 
                 Dim dt As New DataTable
 
