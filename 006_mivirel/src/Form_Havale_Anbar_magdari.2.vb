@@ -208,6 +208,7 @@ Partial Public Class Form_Havale_Anbar_magdari
 
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
 
@@ -234,6 +235,7 @@ Partial Public Class Form_Havale_Anbar_magdari
 
                 cmd3.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
