@@ -30,7 +30,7 @@ Partial Public Class Form_Havale_Anbar_magdari
             ' Int(2.333 + 0.99) = 3.
             R3 = Int(LenNum / 3 + 0.99) 'Number of three digits
             For Count = 1 To R3
-                N(4 - Count + 1) = Val(Mid(S, 3 * (4 - Count) + 1, 3))
+                N(5 - Count) = Val(Mid(S, 3 * (5 - Count) + 1, 3))
             Next Count
             ' UseAnd stays False until a nonzero group is written, so " و " only goes between
             ' groups, never before the first.
@@ -38,7 +38,7 @@ Partial Public Class Form_Havale_Anbar_magdari
             Adad = ""
             For Count = 0 To 4
                 If N(Count) <> 0 Then
-                    Select Case Count - 1
+                    Select Case Count
                         Case 0
                             Adad = Adad & Three(N(Count)) & " تريليون"
                             UseAnd = True
@@ -156,6 +156,9 @@ Partial Public Class Form_Havale_Anbar_magdari
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rp
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rp.Close()
+        rp.Dispose()
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         Call print()
@@ -175,7 +178,7 @@ Partial Public Class Form_Havale_Anbar_magdari
 
             Form_kardaks_kalaa1.TextBox6.Text = Val(TextBox7.Text)
             ' Cells 5 and 8 of the current row feed the stock card. With no current row the
-            ' exception is swallowed and TextBox21 keeps its old value.
+            ' exception is caught, TextBox21 is cleared and the error is shown.
             Form_kardaks_kalaa1.c_g_k = Val(DataGridView1.CurrentRow.Cells(5).Value.ToString)
             Form_kardaks_kalaa1.c_m_k = Val(DataGridView1.CurrentRow.Cells(8).Value.ToString)
             Form_kardaks_kalaa1.TextBox13.Text = ""
@@ -187,7 +190,8 @@ Partial Public Class Form_Havale_Anbar_magdari
             Form_kardaks_kalaa1.new1()
             mojo = objDbfunctions.FunQry("SELECT t_m FROM kardaks where t_m<0 ", ClsFunction.DataType.DataTable)
         Catch ex As Exception
-
+            TextBox21.Clear()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
