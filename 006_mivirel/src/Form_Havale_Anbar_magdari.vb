@@ -322,7 +322,7 @@ Partial Public Class Form_Havale_Anbar_magdari
         cmd1.ExecuteNonQuery()
         Dim cmd2 As New SqlCommand
         cmd2.Connection = Form_voroda.con
-        cmd2.CommandText = " delete from  havale_a_m1 where code_a=" & Val(TextBox7.Text) & " and  code_h=" & Val(TextBox1.Text) & " and    code_h not in (select code_h from havale_a_m2 where code_a=" & Val(TextBox7.Text) & " and  code_h=" & Val(TextBox22.Text) & "and  salmali='" & codesalmali & "') and salmali='" & codesalmali & "'"
+        cmd2.CommandText = " delete from  havale_a_m1 where code_a=" & Val(TextBox7.Text) & " and  code_h=" & Val(TextBox1.Text) & " and    code_h not in (select code_h from havale_a_m2 where code_a=" & Val(TextBox7.Text) & " and  code_h=" & Val(TextBox1.Text) & "and  salmali='" & codesalmali & "') and salmali='" & codesalmali & "'"
         cmd2.CommandType = CommandType.Text
         cmd2.ExecuteNonQuery()
     End Sub
