@@ -74,6 +74,7 @@ Partial Public Class Form_Havale_Anbar_riyali
             End If
 
             cmd_a2.CommandType = CommandType.Text
+            cmd_a2.ExecuteNonQuery()
             Dim cmd_a1 As New SqlCommand()
             cmd_a1.Connection = Form_voroda.con
 
@@ -411,7 +412,7 @@ m0:
         Dim cmd_a1 As New SqlCommand()
         cmd_a1.Connection = Form_voroda.con
 
-        cmd_a1.CommandText = " delete from  havale_a1 where noe='a' and  code_a=" + Val(TextBox7.Text).ToString + " and  code_h=" + Val(TextBox1.Text).ToString + " and    code_h not in (select code_h from havale_a2 where noe='a' and code_a=" + Val(TextBox7.Text).ToString + " and  code_h=" + Val(TextBox22.Text).ToString + "and  salmali=@salmali) and salmali=@salmali"
+        cmd_a1.CommandText = " delete from  havale_a1 where noe='a' and  code_a=" + Val(TextBox7.Text).ToString + " and  code_h=" + Val(TextBox1.Text).ToString + " and    code_h not in (select code_h from havale_a2 where noe='a' and code_a=" + Val(TextBox7.Text).ToString + " and  code_h=" + Val(TextBox1.Text).ToString + "and  salmali=@salmali) and salmali=@salmali"
         cmd_a1.Parameters.AddWithValue("@salmali", codesalmali)
         cmd_a1.CommandType = CommandType.Text
         cmd_a1.ExecuteNonQuery()
