@@ -305,6 +305,10 @@ Partial Public Class Form_Havale_Anbar_riyali
                 cmd2.ExecuteNonQuery()
 
             Catch ex As Exception
+                cmd.CommandText = "delete from havale_a2 where salmali=@salmali and code_h=@code_h and r=@r and code_a=@code_a and noe=@noe"
+                cmd.ExecuteNonQuery()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Try
