@@ -50,13 +50,13 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
 
                 End If
+            End If
+            If e.KeyCode = Keys.Tab Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
             End If
             ' check_tadad runs on every key release while rows are visible, not only on Enter.
             If DataGridView1.DisplayedRowCount(True) > 0 Then
@@ -104,6 +104,10 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             Try
                 cmdinsert2.ExecuteNonQuery()
             Catch ex As Exception
+                cmdinsert.CommandText = "delete from havale_a2 where salmali=@salmali and code_h=@code_h and r=@r and code_a=@code_a and noe=@noe"
+                cmdinsert.ExecuteNonQuery()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, 0)
+                Exit Sub
             End Try
 
             ' After both inserts, the shown code is max_code() - 1. For example, if max_code() now
@@ -155,11 +159,12 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
                 cmdinsert.Parameters.AddWithValue("@noe", "b")
                 Try
                     cmdinsert.ExecuteNonQuery()
-                    db_show()
                     ' TextBox22 holds the code this form has open. Edits, saves and deletes are
                     ' refused while it differs from TextBox1.
                     TextBox22.Text = Trim(TextBox1.Text)
+                    db_show()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, 0)
                 End Try
 
             End If
