@@ -95,6 +95,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             ' This is the number of three-digit groups, rounded up. Example: 7 digits gives
             ' Int(2.33 + 0.99) = 3.
             MaxLength = Int(Length / 3 + 0.99)
+            If MaxLength > 4 Then MaxLength = 4
             For i = 1 To MaxLength
                 ' Slot i reads from position 3*(4-i)+1, so only digits 1 to 12 are read. The last
                 ' three digits are never spelled here, which is why printOsko passes amounts
