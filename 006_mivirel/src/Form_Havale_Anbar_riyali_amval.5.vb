@@ -319,7 +319,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
 
         obj.SetParameterValue("samat1", samat1)
-        obj.SetParameterValue("name1", "")
+        obj.SetParameterValue("name1", name1)
         obj.SetParameterValue("samat2", samat2)
         obj.SetParameterValue("name2", name2)
 
