@@ -132,7 +132,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
             DataGridView1.CurrentRow.Cells(14).Value = Val(tablecheckamval.Rows(0)(4).ToString)
             DataGridView1.CurrentRow.Cells(15).Value = Val(tablecheckamval.Rows(0)(5).ToString)
             sabt2()
-        Else
+        ElseIf tablecheckamval.Rows.Count > 1 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
 
