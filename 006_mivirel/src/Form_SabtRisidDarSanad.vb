@@ -242,7 +242,7 @@ Public Class Form_SabtRisidDarSanad
                 calriro.set_data.user_name = Fensaro.modPublic.user_name
                 calriro.set_data.user_name_sys = Fensaro.modPublic.user_name_sys
                 calriro.set_data.id_shercat = Fensaro.modPublic.id_shercat
-                calriro.set_data.DatabaseName = Trim(dt.Rows(0)(0).ToString)
+                calriro.set_data.DatabaseName = Trim(Fensaro.set_data.databaseName)
 
                 calriro.set_data.name_karbar = "کاربر : "
                 calriro.set_data.name_shercat = Fensaro.set_data.name_shercat
