@@ -308,7 +308,7 @@ Partial Public Class Form_SoratjalaseTahvil
             End If
 
         End If
-        t7.Text = Val(Replace(TextBox4.Text, ",", "")) + Val(Replace(t6.Text, ",", "")) + Val(Replace(t6.Text, ",", "")) - Val(Replace(t4.Text, ",", ""))
+        t7.Text = Val(Replace(TextBox4.Text, ",", "")) + Val(Replace(t2.Text, ",", "")) + Val(Replace(t6.Text, ",", "")) - Val(Replace(t4.Text, ",", ""))
 
 
     End Sub
