@@ -33,7 +33,7 @@ Partial Public Class Form_SoratjalaseTahvil
             Next
             ' Int(A / 3 + 0.99) is the number of three-digit groups, rounded up. Example: A = 10
             ' gives 4.
-            For B = 1 To Int(A / 3 + 0.99)
+            For B = 1 To Math.Min(Int(A / 3 + 0.99), 4)
 
                 ThreeNum(4 - B + 1) = Val(Mid(HundOneString, 3 * (4 - B) + 1, 3))
             Next
@@ -414,6 +414,7 @@ Partial Public Class Form_SoratjalaseTahvil
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
