@@ -120,7 +120,7 @@ Partial Public Class Form_SoratjalaseTahvil
 
                         Dim commend As New SqlClient.SqlCommand
                         commend.Connection = Form_voroda.con
-                        commend.CommandText = " delete from SoratjalaseTahvil2 where r='" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "'and code_g='" & Val(TextBox1.Text) & "' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " "
+                        commend.CommandText = " delete from SoratjalaseTahvil2 where noe='b' and r='" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "'and code_g='" & Val(TextBox1.Text) & "' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " "
                         commend.CommandType = CommandType.Text
                         commend.ExecuteNonQuery()
 
