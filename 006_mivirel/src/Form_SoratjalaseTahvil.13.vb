@@ -101,10 +101,10 @@ Partial Public Class Form_SoratjalaseTahvil
     End Sub
 
     ''' <summary>
-    ''' Runs on t4 changes as well as t2, so the total in t7 is recomputed when either amount
-    ''' changes.
+    ''' Runs on t2 changes; t4 has its own handler, and both recompute the total in t7 when
+    ''' their amount changes.
     ''' </summary>
-    Private Sub t2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t4.TextChanged, t2.TextChanged
+    Private Sub t2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t2.TextChanged
         ' The format has no decimal places, so fractional amounts are shown rounded. The caret is
         ' moved to the end because rewriting Text resets it.
         Me.t2.Text = Format(Val(Replace(t2.Text, ",", "")), "###,###,###,###,###,###")
@@ -173,7 +173,7 @@ Partial Public Class Form_SoratjalaseTahvil
         Me.t7.Text = Val(Replace(Me.TextBox4.Text, ",", "")) + Val(Replace(Me.t2.Text, ",", "")) + Val(Replace(Me.t6.Text, ",", "")) - Val(Replace(Me.t4.Text, ",", ""))
     End Sub
 
-    Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t2.KeyDown, t1.KeyDown
+    Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
         If e.KeyCode = Keys.Enter Then Me.t2.Focus()
     End Sub
 
@@ -292,6 +292,7 @@ Partial Public Class Form_SoratjalaseTahvil
             set_data.code_v1 = 0
             set_data.code_v2 = 0
             f_vab_a.noe = 0
+            f_vab_a.Dispose()
         End If
 
 
