@@ -64,6 +64,7 @@ Partial Public Class Form_SoratjalaseTahvil
             calriro.set_data.code_v1 = 0
             calriro.set_data.code_v2 = 0
             x.noe = 0
+            x.Dispose()
         End If
 
     End Sub
