@@ -28,10 +28,9 @@ Partial Public Class Form_SoratjalaseTahvil
         ' name taken from the 11th character of namesalmali onward.
         tarikh2 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(2).ToString))
         tarikh3 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(3).ToString))
-        ' The fiscal-year bounds are compared as trimmed strings, not dates, so the range check
-        ' holds only when the entered date and both bounds share one zero-padded layout. Both ends
+        ' The fiscal-year bounds are compared as dates through the day differences above. Both ends
         ' are inclusive.
-        If Trim(TextBox2.Text) >= Trim(ds1.Tables("sal_mali1").Rows(0).Item(2).ToString) And Trim(TextBox2.Text) <= Trim(ds1.Tables("sal_mali1").Rows(0).Item(3).ToString) Then
+        If tarikh2 <= 0 And tarikh3 >= 0 Then
             If Trim(TextBox1.Text) = "" Then
                 ' A new record has no code yet, so max_code() stands in as the code it will get.
                 ' The previous neighbour is the latest date among smaller codes, and the next is
@@ -236,6 +235,12 @@ Partial Public Class Form_SoratjalaseTahvil
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                ' A typed code's header may already exist (insert1_aval adds it), so only a new
+                ' code stops here.
+                If Trim(TextBox1.Text) = "" Then
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
             End Try
             ' Relies on max_code() returning the next free code. After the header insert, that
             ' value minus one is the code just written: 37 before the insert gives 38 after, so 37
@@ -261,6 +266,7 @@ Partial Public Class Form_SoratjalaseTahvil
                 ' complete.
                 TextBox22.Text = TextBox1.Text
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
