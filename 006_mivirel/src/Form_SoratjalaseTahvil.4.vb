@@ -116,10 +116,10 @@ Partial Public Class Form_SoratjalaseTahvil
 
 
 
-        ' Errors here are swallowed. Renumbering may stop partway, and the header boxes keep their
-        ' earlier values.
+        ' Errors here are shown in a message box. Renumbering may stop partway, and the header
+        ' boxes keep their earlier values.
         Try
-            DTab = objDbfunctions.FunQry("SELECT r FROM  SoratjalaseTahvil2 (nolock) where  " + shartsalmalideh + "  code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & "  and  noe='b' order by r", DataType.DataTable)
+            DTab = objDbfunctions.FunQry("SELECT DISTINCT r FROM  SoratjalaseTahvil2 (nolock) where  " + shartsalmalideh + "  code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & "  and  noe='b' order by r", DataType.DataTable)
             ' The header fields load only when the request has lines in SoratjalaseTahvil2;
             ' otherwise they keep what they held.
             If DTab.Rows.Count > 0 Then
@@ -132,7 +132,7 @@ Partial Public Class Form_SoratjalaseTahvil
                         ' Rows are renumbered in ascending r order, so a new number is never above
                         ' the old one and never lands on a row not yet renumbered. For example, r
                         ' values 2, 5, 9 become 1, 2, 3. Rows sharing an r are updated together,
-                        ' so 2, 5, 5, 9 become 1, 2, 2, 4.
+                        ' so 2, 5, 5, 9 become 1, 2, 2, 3.
                         .CommandText = " update  SoratjalaseTahvil2 set r=@r  where  " + shartsalmalideh + "  code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & "   and  noe='b' and r=" & Val(DTab.Rows(i).Item(0).ToString)
                         .CommandType = CommandType.Text
                         .Parameters.AddWithValue("@r", i + 1)
@@ -157,7 +157,7 @@ Partial Public Class Form_SoratjalaseTahvil
                 End If
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Try
             ' This replaces the total set above, rounded to two decimals, so 3.456 gives 3.46. Any
