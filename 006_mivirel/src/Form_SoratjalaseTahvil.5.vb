@@ -89,7 +89,7 @@ Partial Public Class Form_SoratjalaseTahvil
         DataGridView1.Columns(39).DataPropertyName = "m2"
         DataGridView1.Columns(40).DataPropertyName = "t12"
         DataGridView1.Columns(41).DataPropertyName = "t22"
-        DataGridView1.Columns(42).DataPropertyName = "v21"
+        DataGridView1.Columns(42).DataPropertyName = "v12"
         DataGridView1.Columns(43).DataPropertyName = "v22"
 
         DataGridView1.Columns(44).DataPropertyName = "m12"
@@ -101,7 +101,7 @@ Partial Public Class Form_SoratjalaseTahvil
         DataGridView1.Columns(49).DataPropertyName = "m3"
         DataGridView1.Columns(50).DataPropertyName = "t13"
         DataGridView1.Columns(51).DataPropertyName = "t23"
-        DataGridView1.Columns(52).DataPropertyName = "v23"
+        DataGridView1.Columns(52).DataPropertyName = "v13"
         DataGridView1.Columns(53).DataPropertyName = "v23"
 
         DataGridView1.Columns(54).DataPropertyName = "m13"
@@ -113,7 +113,7 @@ Partial Public Class Form_SoratjalaseTahvil
         DataGridView1.Columns(59).DataPropertyName = "m4"
         DataGridView1.Columns(60).DataPropertyName = "t14"
         DataGridView1.Columns(61).DataPropertyName = "t24"
-        DataGridView1.Columns(62).DataPropertyName = "v24"
+        DataGridView1.Columns(62).DataPropertyName = "v14"
         DataGridView1.Columns(63).DataPropertyName = "v24"
 
         DataGridView1.Columns(64).DataPropertyName = "m14"
