@@ -56,7 +56,7 @@ Partial Public Class Form_SoratjalaseTahvil
         If DataGridView1.CurrentCell.ColumnIndex = 10 Or DataGridView1.CurrentCell.ColumnIndex = 11 Or DataGridView1.CurrentCell.ColumnIndex = 13 Or DataGridView1.CurrentCell.ColumnIndex = 14 Then
             ' The value a quantity, price, percentage or percentage-amount cell had before editing
             ' is kept in mab.
-            mab = Val(DataGridView1.CurrentCell.Value.ToString)
+            mab = Val(Convert.ToString(DataGridView1.CurrentCell.Value))
         End If
 
     End Sub
@@ -312,7 +312,9 @@ Partial Public Class Form_SoratjalaseTahvil
             ' For example, 225 × 100 / 2501 = 8.9964, which gives 9. This runs before the
             ' recalculation below, so column 14 is then rewritten from the rounded percentage: 9%
             ' of 2501 = 225.
-            DataGridView1.CurrentRow.Cells(13).Value = Math.Round(Val(DataGridView1.CurrentCell.Value.ToString) * 100 / Val(DataGridView1.CurrentRow.Cells(12).Value.ToString), 2)
+            If Val(DataGridView1.CurrentRow.Cells(12).Value.ToString) <> 0 Then
+                DataGridView1.CurrentRow.Cells(13).Value = Math.Round(Val(DataGridView1.CurrentCell.Value.ToString) * 100 / Val(DataGridView1.CurrentRow.Cells(12).Value.ToString), 2)
+            End If
         End If
 
         Try
