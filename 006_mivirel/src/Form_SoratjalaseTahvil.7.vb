@@ -223,6 +223,7 @@ Partial Public Class Form_SoratjalaseTahvil
                     set_data.code_v2 = 0
                     Call enter_moshkhat()
                     fr_e.noe = 0
+                    fr_e.Dispose()
                 End If
             End If
 
