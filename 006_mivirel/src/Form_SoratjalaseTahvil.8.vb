@@ -16,8 +16,9 @@ Partial Public Class Form_SoratjalaseTahvil
     ''' </summary>
     Public Sub enter_moshkhat()
         ' Any exception ends the method silently, for example a cell whose Value is Nothing, or no
-        ' current row. Boxes of later blocks then keep the names of the previously shown row.
+        ' current row. Boxes of later blocks are then left empty.
         Try
+            ListBox2.Text = "" : ListBox4.Text = "" : ListBox1.Text = "" : ListBox3.Text = ""
             ' Account codes are compared as trimmed text with single quotes doubled, so O'B is
             ' sent as 'O''B'. Matches are limited to salmali equal to Val(codesalmali) and to rows
             ' whose code_a, code_sh, code_b, code_da and code_dy are '0'.
@@ -238,12 +239,12 @@ Partial Public Class Form_SoratjalaseTahvil
                         j = -1
                     End If
 
-                    If e.KeyCode = Keys.Tab Then
-                        Me.DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
                 End If
+            End If
+            If e.KeyCode = Keys.Tab Then
+                Me.DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
             End If
             ' Runs on the release of any key, not only Enter, whenever at least one row is at
             ' least partly visible.
