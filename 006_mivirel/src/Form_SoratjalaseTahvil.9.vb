@@ -67,7 +67,11 @@ Partial Public Class Form_SoratjalaseTahvil
 
 
         Catch ex As Exception
-
+            ' A number reused from TextBox6 may already have its header, and its rows are added to it.
+            If Val(TextBox6.Text) = 0 Then
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", , MessageBoxIcon.Error)
+                Exit Sub
+            End If
         End Try
 
         If DataGridView1.Rows.Count > 0 Then
@@ -82,8 +86,8 @@ Partial Public Class Form_SoratjalaseTahvil
                     sqlcmmd.Parameters.AddWithValue("@code_h", S)
                     sqlcmmd.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
                     ' Row numbers depend on the grid index, not on how many rows were checked. For
-                    ' example, h=1 and i=0 give r=2, and unchecked rows leave gaps.
-                    sqlcmmd.Parameters.AddWithValue("@r", i + 1 + h)
+                    ' example, h=1 and i=0 give r=1, and unchecked rows leave gaps.
+                    sqlcmmd.Parameters.AddWithValue("@r", i + h)
                     sqlcmmd.Parameters.AddWithValue("@code_k_k", Val(DataGridView1.Rows(i).Cells(12).Value.ToString))
                     sqlcmmd.Parameters.AddWithValue("@code_m_k", Val(DataGridView1.Rows(i).Cells(13).Value.ToString))
                     sqlcmmd.Parameters.AddWithValue("@code_h_k", Val(DataGridView1.Rows(i).Cells(3).Value.ToString))
@@ -111,7 +115,7 @@ Partial Public Class Form_SoratjalaseTahvil
                     Try
                         sqlcmmd.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", , MessageBoxIcon.Error)
                     End Try
 
                 End If
