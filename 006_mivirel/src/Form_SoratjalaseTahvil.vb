@@ -117,7 +117,7 @@ Partial Public Class Form_SoratjalaseTahvil
             Else
                 ' Rows whose column 1 is above zero keep columns 3, 10 and 11 fixed. Other rows
                 ' may edit them.
-                If Val(DataGridView1.CurrentRow.Cells(1).Value.ToString) > 0 Then
+                If Val(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value)) > 0 Then
                     DataGridView1.Columns(3).ReadOnly = True
                     DataGridView1.Columns(10).ReadOnly = True
                     DataGridView1.Columns(11).ReadOnly = True
