@@ -151,10 +151,10 @@ Public Class Form_Tarife_Daste_Cheke_a
     End Function
     ''' <summary>
     ''' TextBox1 is not in the shared key handler below, so the F-keys are handled again here. The
-    ''' next book code is recomputed on every key release while a bank name is resolved.
+    ''' next book code is recomputed on key release while a bank name is resolved and no book code is set.
     ''' </summary>
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp
-        If Trim(TextBox2.Text) <> "" Then
+        If Trim(TextBox2.Text) <> "" AndAlso Trim(TextBox3.Text) = "" Then
             max_code()
         End If
         If Trim(TextBox1.Text) = "" Then
@@ -240,7 +240,7 @@ Public Class Form_Tarife_Daste_Cheke_a
             ' Start plus count must stay at or below 999,999,999,999,999, the 15 digits TextBox5
             ' allows. Decimal keeps all 15 digits exact. For example, start 999999999999995 with
             ' count 10 sums past the limit and is rejected.
-            If CDec(TextBox5.Text) + CDec(TextBox6.Text) > 999999999999999 Then
+            If CDec(Val(TextBox5.Text)) + CDec(Val(TextBox6.Text)) > 999999999999999 Then
                 Pmsgbox.ShowMessage(1, "شماره چک بزرگتر از 15 رقم می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox1.Focus()
             Else
@@ -291,7 +291,7 @@ Public Class Form_Tarife_Daste_Cheke_a
                             ins.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                             ' Last cheque number, e.g. 5000 + 25 - 1 = 5024. The grid shows it in
                             ' the end-number column.
-                            ins.Parameters.AddWithValue("@sh_pa", CDec(TextBox5.Text) + CDec(TextBox6.Text) - 1)
+                            ins.Parameters.AddWithValue("@sh_pa", CDec(Val(TextBox5.Text)) + CDec(Val(TextBox6.Text)) - 1)
                             ins.ExecuteNonQuery()
                             sabt_k()
                         Else
@@ -307,7 +307,7 @@ Public Class Form_Tarife_Daste_Cheke_a
                             ins.Parameters.AddWithValue("@name_d", Trim(TextBox4.Text))
                             ins.Parameters.AddWithValue("@sh_sh", Trim(TextBox5.Text))
                             ins.Parameters.AddWithValue("@tadad", Val(TextBox6.Text))
-                            ins.Parameters.AddWithValue("@sh_pa", CDec(TextBox5.Text) + CDec(TextBox6.Text) - 1)
+                            ins.Parameters.AddWithValue("@sh_pa", CDec(Val(TextBox5.Text)) + CDec(Val(TextBox6.Text)) - 1)
                             ins.Parameters.AddWithValue("@salmali", codesalmali)
                             ins.ExecuteNonQuery()
                             sabt_k()
@@ -326,7 +326,7 @@ Public Class Form_Tarife_Daste_Cheke_a
     End Sub
     ''' <summary>
     ''' After confirmation, deletes the book and its leaves for this bank and year. Deletion is
-    ''' refused when the first leaf with vazeat above 0 has a mablag above 0.
+    ''' refused when any leaf with vazeat above 0 has a mablag above 0.
     ''' </summary>
     Private Sub del()
         If Trim(TextBox2.Text) = "" Then
@@ -341,14 +341,14 @@ Public Class Form_Tarife_Daste_Cheke_a
         Else
             Dim dt As New DataTable
             dt = objDbfunctions.FunQry("SELECT mablag  FROM moror_dasta_chek where  code_b ='" & Val(TextBox1.Text) & "'  and code_d ='" & Val(TextBox3.Text) & "'  and   salmali='" & codesalmali & "' and vazeat>0 ", ClsFunction.DataType.DataTable)
-            If dt.Rows.Count > 0 Then
-                If Val(dt.Rows(0).Item(0).ToString) > 0 Then
+            For Each r As DataRow In dt.Rows
+                If Val(r.Item(0).ToString) > 0 Then
                     Pmsgbox.ShowMessage(1, "دسته چک فوق قبلا استفاده شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBox3.Focus()
                     TextBox3.Select()
                     Exit Sub
                 End If
-            End If
+            Next
             If Pmsgbox.ShowMessage(1, " آیا می خواهید کد دسته چک " & TextBox3.Text & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                 objDbfunctions.FunQry(" delete from dasta_chek where code_d='" & Val(TextBox3.Text) & "' and code_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
                 objDbfunctions.FunQry(" delete from moror_dasta_chek where code_d='" & Val(TextBox3.Text) & "' and code_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
