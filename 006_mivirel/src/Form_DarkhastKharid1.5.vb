@@ -362,6 +362,14 @@ Partial Public Class Form_DarkhastKharid1
                 ' '0', or, for asset groups only, when g3 or g4 is '0'.
                 dtt = objDbfunctions.FunQry(" select * from  Darkhastkharid2 where  code_g=" & Val(t1.Text) & " and    (  code_k=0 or code_k is null or tadad=0 or tadad is null  or g1='0'   or g2='0'  or (g3='0' and code_k in(select code from groh_kala where amval='1' and salmali='" & codesalmali & "') )  or (g4='0' and code_k in(select code from groh_kala where amval='1' and salmali='" & codesalmali & "')  ) )  and salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
                 If dtt.Rows.Count > 0 Then
+                    ' When every line is incomplete, the deletion below would leave nothing to register.
+                    Dim cmdAll As New SqlCommand("select count(*) from Darkhastkharid2 where code_g=@code_g and salmali=@salmali", Form_voroda.con)
+                    cmdAll.Parameters.AddWithValue("@code_g", Val(t1.Text))
+                    cmdAll.Parameters.AddWithValue("@salmali", codesalmali)
+                    If dtt.Rows.Count >= Val(cmdAll.ExecuteScalar() & "") Then
+                        Call Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ")
+                        Exit Sub
+                    End If
                     ' Incomplete rows exist; answering No keeps them and cancels the save.
                     If Pmsgbox.ShowMessage(1, "اطلاعات ناقص می باشد در صورت ثبت سطرهای ناقص حذف خواهد شد آیا ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                         Exit Sub
