@@ -126,6 +126,11 @@ Partial Public Class Form_DarkhastKharid2
                         cmd.CommandType = CommandType.Text
                         cmd.Parameters.AddWithValue("@r", i - 1)
                         cmd.ExecuteNonQuery()
+                        cmd.CommandText = " update g_anbar2 set rKh=@r  where  code_gKh=@code_gKh and salmaliKh=@salmaliKh and rKh=@oldr"
+                        cmd.Parameters.AddWithValue("@code_gKh", CStr(Val(t1.Text)))
+                        cmd.Parameters.AddWithValue("@salmaliKh", codesalmali)
+                        cmd.Parameters.AddWithValue("@oldr", CStr(i))
+                        cmd.ExecuteNonQuery()
 
                     Next
                     Call db_show()
