@@ -121,6 +121,9 @@ Partial Public Class Form_DarkhastKharid1
             report.RecordSelectionFormula = " {Darkhastkharid.salmali}=" + codesalmali & " and {Darkhastkharid.code_g}=" & Val(t1.Text)
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
@@ -213,6 +216,9 @@ Partial Public Class Form_DarkhastKharid1
             report.RecordSelectionFormula = " {Darkhastkharid.salmali}=" + codesalmali & " and {Darkhastkharid.code_g}=" & Val(t1.Text)
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try

@@ -139,6 +139,9 @@ Partial Public Class Form_DarkhastKharid2
         rep_tarakonesh.RecordSelectionFormula = " {Darkhastkharid.salmali}=" & codesalmali & " and {Darkhastkharid.code_g}=" & Val(t1.Text)
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep_tarakonesh
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep_tarakonesh.Close()
+        rep_tarakonesh.Dispose()
     End Sub
     ''' <summary>
     ''' Signed layout. Like prints, but it also looks up who signs for the request date.
@@ -242,6 +245,9 @@ Partial Public Class Form_DarkhastKharid2
             rep_tarakonesh.RecordSelectionFormula = " {Darkhastkharid.salmali}=" & codesalmali & " and {Darkhastkharid.code_g}=" & Val(t1.Text)
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep_tarakonesh
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep_tarakonesh.Close()
+            rep_tarakonesh.Dispose()
 
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -343,6 +349,9 @@ Partial Public Class Form_DarkhastKharid2
                 rep_tarakonesh.RecordSelectionFormula = " {Darkhastkharid.salmali}=" & codesalmali & " and {Darkhastkharid.code_g}=" & Val(t1.Text)
                 Form_gozaresh.CrystalReportViewer1.ReportSource = rep_tarakonesh
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                rep_tarakonesh.Close()
+                rep_tarakonesh.Dispose()
 
             Catch ex As Exception
                 Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
