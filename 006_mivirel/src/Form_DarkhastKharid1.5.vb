@@ -89,6 +89,7 @@ Partial Public Class Form_DarkhastKharid1
                             fasl.NoeُShart = " and  code_g=8   "
 
                             fasl.ShowDialog()
+                            fasl.Dispose()
 
                             ' Levels g to v2 go to cells 15–21 and code_m1..code_m3 to cells
                             ' 43–45; the other picker columns use 22–28/46–48, 29–35/49–51 and
@@ -136,6 +137,7 @@ Partial Public Class Form_DarkhastKharid1
                             ' code_m 2 or 3.
                             fasl.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
                             fasl.ShowDialog()
+                            fasl.Dispose()
 
                             If set_data.code_g > 0 Then
                                 DataGridView1.CurrentCell.Value = set_data.code_h
@@ -186,6 +188,7 @@ Partial Public Class Form_DarkhastKharid1
                                 fasl.noe = 113
                                 fasl.NoeُShart = " and  code_g=9   "
                                 fasl.ShowDialog()
+                                fasl.Dispose()
 
                                 If set_data.code_g > 0 Then
                                     DataGridView1.CurrentCell.Value = set_data.code_h
@@ -239,6 +242,7 @@ Partial Public Class Form_DarkhastKharid1
                                 fasl.noe = 114
                                 fasl.NoeُShart = " and  code_g=9   "
                                 fasl.ShowDialog()
+                                fasl.Dispose()
 
                                 If set_data.code_g > 0 Then
                                     DataGridView1.CurrentCell.Value = set_data.code_h

@@ -225,6 +225,7 @@ Partial Public Class Form_DarkhastKharid1
         fasl.noe = 112
         fasl.NoeُShart = " and  code_g=1 and code_k=11 and (code_m=2 or  code_m=3)  "
         fasl.ShowDialog()
+        fasl.Dispose()
         If set_data.code_g > 0 Then
             code_g = set_data.code_g : code_k = set_data.code_k : code_m = set_data.code_m : code_t1 = set_data.code_t1
             code_t2 = set_data.code_t2 : code_v1 = set_data.code_v1 : code_v2 = set_data.code_v2
