@@ -38,6 +38,32 @@ Public Class RequestTests
         Assert.Contains("{DarkastAnbar.code_g}=1", printed)
     End Sub
 
+    <Fact>
+    Public Sub GoodsRequestKeepsANegativeQuantityTypedAsItsSize()
+        Records.Base()
+        Sql("delete from DarkastAnbar1 where salmali=@p0", CInt(Year))
+        Sql("delete from DarkastAnbar2 where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_DarkhastAsAnbar)(Sub() Item(Main, "درخواستکالاازانبارToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/06/01")
+                    SetText(f, "t3", "1011")
+                    SetText(f, "t5", "1012")
+                    SetText(f, "TextBox15", "لوازم تعمیر")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
+                    Cell(grid, 0, 1, "11")
+                    Cell(grid, 0, 4, -3)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(3, CInt(Sql("select tadad from DarkastAnbar2 where salmali=@p0 and code_g=1 and code_k='11'", CInt(Year))))
+    End Sub
+
     ''' <summary>Writes and registers purchase request 22 (5 bags of item 11) through its window, its number typed key by key.</summary>
     Friend Shared Sub PurchaseRequest()
         Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
