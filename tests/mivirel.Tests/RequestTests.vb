@@ -64,6 +64,39 @@ Public Class RequestTests
         Assert.Equal(3, CInt(Sql("select tadad from DarkastAnbar2 where salmali=@p0 and code_g=1 and code_k='11'", CInt(Year))))
     End Sub
 
+    <Fact>
+    Public Sub PurchaseRequestWhoseOnlyLineHasNoItemIsKeptWhenRegistered()
+        Records.Base()
+        Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
+        Sql("delete from Darkhastkharid2 where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_DarkhastKharid2)(Sub() Item(Main, "درخواستخریدToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "t2", "1402/06/01")
+                    SetText(f, "t3", "1011")
+                    SetText(f, "t5", "1012")
+                    SetText(f, "t1", "2")
+                    Press(Member(f, "t1"), Keys.D2)
+                    SetText(f, "t1", "22")
+                    Press(Member(f, "t1"), Keys.D2)
+                    Press(Member(f, "t1"), Keys.Enter)
+                    ' A quantity, its item not chosen yet; then Save, its questions answered Yes.
+                    Dim grid = CType(Member(f, "DataGridView1"), DataGridView)
+                    Cell(grid, 0, 6, 5)
+                    Click(f, "SaveToolStripButton")
+                    ' Told to complete it, the user picks the item and saves again.
+                    Cell(grid, 0, 3, "11")
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True(Sql("select sabt from Darkhastkharid1 where salmali=@p0 and code_g=22", CInt(Year)) & "" = "1", String.Join(" / ", seen))
+        Assert.Equal(5, CInt(Sql("select tadad from Darkhastkharid2 where salmali=@p0 and code_g=22 and code_k='11'", CInt(Year))))
+    End Sub
+
     ''' <summary>Writes and registers purchase request 22 (5 bags of item 11) through its window, its number typed key by key.</summary>
     Friend Shared Sub PurchaseRequest()
         Sql("delete from Darkhastkharid1 where salmali=@p0", CInt(Year))
