@@ -483,13 +483,13 @@ Partial Public Class Form_Havale_Anbar_magdari
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = Me.BindingNavigator1
-                        Me.SaveToolStripButton.Select()
-                    End If
                 End If
 
+            End If
+            If e.KeyCode = Keys.Tab Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = Me.BindingNavigator1
+                Me.SaveToolStripButton.Select()
             End If
             If DataGridView1.DisplayedRowCount(True) > 0 Then
                 check_tadad()

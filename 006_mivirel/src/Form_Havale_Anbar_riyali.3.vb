@@ -248,15 +248,12 @@ Partial Public Class Form_Havale_Anbar_riyali
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-
-
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
                 End If
+            End If
+            If e.KeyCode = Keys.Tab Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
             End If
             ' check_tadad runs after every key release, not just Enter, as long as at least one
             ' row is displayed.
