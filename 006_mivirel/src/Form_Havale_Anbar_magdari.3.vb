@@ -76,14 +76,15 @@ Partial Public Class Form_Havale_Anbar_magdari
                 UpdateValues.Parameters.AddWithValue("@tadad", 0)
                 UpdateValues.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
                 UpdateValues.Connection = Form_voroda.con
-                ' A failed insert is swallowed silently, leaving TextBox22 unchanged, so the
+                ' A failed insert is shown and leaves TextBox22 unchanged, so the
                 ' code-mismatch guard will block later actions.
                 Try
                     UpdateValues.ExecuteNonQuery()
-                    db_show()
                     ' TextBox22 is set only after the write succeeds.
                     TextBox22.Text = Trim(TextBox1.Text)
+                    db_show()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
 
 

@@ -351,7 +351,7 @@ Partial Public Class Form_Havale_Anbar_riyali
                 da2.Fill(dt2)
             End Using
             ' The first line, with r = 1, is added only if the voucher has no lines. TextBox22 is
-            ' set only when that insert and the reload succeed.
+            ' set once that insert succeeds; a failure is shown.
             If dt2.Rows.Count < 1 Then
                 Dim cmd2 As New SqlClient.SqlCommand
                 cmd2.Connection = Form_voroda.con
@@ -365,10 +365,10 @@ Partial Public Class Form_Havale_Anbar_riyali
                 cmd2.Parameters.AddWithValue("@noe", "a")
                 Try
                     cmd2.ExecuteNonQuery()
-                    db_show()
                     TextBox22.Text = Trim(TextBox1.Text)
+                    db_show()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             End If
         End If
