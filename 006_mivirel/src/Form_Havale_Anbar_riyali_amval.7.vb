@@ -111,6 +111,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Try
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
