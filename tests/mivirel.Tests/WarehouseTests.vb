@@ -225,6 +225,29 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub GoodsIssueLeftWithOnlyItsEmptyLineIsRemovedWhenItsWindowCloses()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String), written As Integer
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Havale_Anbar_riyali)(Sub() Item(Main, "حوالهانبارریالیToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/10")
+                    SetText(f, "TextBox3", "مصرف تعمیرات")
+                    Press(Member(f, "TextBox3"), Keys.Enter)
+                    written = CInt(Sql("select count(*) from havale_a1 where salmali=@p0 and noe='a'", CInt(Year)))
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        ' Enter wrote the issue and its first, empty line; closed without a line typed, neither is kept.
+        Assert.Equal(1, written)
+        Assert.Equal(0, CInt(Sql("select count(*) from havale_a2 where salmali=@p0 and noe='a'", CInt(Year))))
+        Assert.Equal(0, CInt(Sql("select count(*) from havale_a1 where salmali=@p0 and noe='a'", CInt(Year))))
+    End Sub
+
+    <Fact>
     Public Sub StockCountListNamesItsGoodsAndIsRegisteredWithoutItsEmptyLine()
         Records.Base()
         Sql("delete from anbargardanik where salmali=@p0", CInt(Year))
