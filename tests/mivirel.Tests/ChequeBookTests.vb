@@ -44,4 +44,39 @@ Public Class ChequeBookTests
         ' Closing the book releases its lock for the year.
         Assert.Equal(0, CInt(Sql("select chek_moshtary from falag_form where salmali=@p0", CInt(Year))))
     End Sub
+    <Fact>
+    Public Sub ABookWithAPaidLeafIsNotDeletedWhenItsFirstUsedLeafHasNoAmount()
+        Records.Base()
+        ' Bank 5 (an account of ledger 103) and its book 1 of two leaves, both used: the first without an amount, the second paid 500,000.
+        Sql("insert into hasab_moein (code1, code2, name2, salmali) values (103, '5', @p0, @p1)", "بانک ملت", CInt(Year))
+        For Each register In {"dasta_chek", "moror_dasta_chek"}
+            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
+        Next
+        Sql("insert into dasta_chek (salmali, code_b, name_b, code_d, name_d, sh_sh, tadad, sh_pa) values (@p0, '5', @p1, 1, @p2, '1000', 2, '1001')", CInt(Year), "بانک ملت", "دسته اول")
+        For Each leaf In {({1000, 0}), ({1001, 500000})}
+            Sql("insert into moror_dasta_chek (salmali, code_b, name_b, code_d, name_d, sh_chek, r, vazeat, mablag) values (@p0, '5', @p1, 1, @p2, @p3, @p4, '1', @p5)", CInt(Year), "بانک ملت", "دسته اول", CStr(leaf(0)), leaf(0) - 999, leaf(1))
+        Next
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            ' The book definition, from the payment window's menu; the book picked by bank and code, then Delete.
+            Dim pay = DefaultForm("Form_pardakhta")
+            Display(pay)
+            Try
+                Within(Of Form_Tarife_Daste_Cheke_a)(Sub() Item(pay, "تعریفدستهچکToolStripMenuItem1").PerformClick(),
+                    Sub(f)
+                        SetText(f, "TextBox1", "5")
+                        SetText(f, "TextBox3", "1")
+                        Click(f, "ToolStripButton1")
+                    End Sub)
+            Finally
+                pay.Close()
+            End Try
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal(2, CInt(Sql("select count(*) from moror_dasta_chek where salmali=@p0 and code_b='5' and code_d=1", CInt(Year))))
+        Assert.Equal(1, CInt(Sql("select count(*) from dasta_chek where salmali=@p0 and code_b='5' and code_d=1", CInt(Year))))
+        Assert.Contains(seen, Function(m) m.Contains("قبلا استفاده شده است"))
+    End Sub
 End Class
