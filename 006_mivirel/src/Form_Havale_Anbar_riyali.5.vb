@@ -174,6 +174,9 @@ Partial Public Class Form_Havale_Anbar_riyali
             report.RecordSelectionFormula = "{havale_a.salmali}=" & Val(codesalmali) & " and {havale_a.noe}='a' and {havale_a.code_h}=" & Val(TextBox1.Text) & " and {havale_a.code_a}=" & Val(TextBox7.Text)
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
         Catch ex As Exception
         End Try
     End Sub

@@ -52,5 +52,8 @@ Partial Public Class Form_Havale_Anbar_riyali
         End Try
         Form_gozaresh.CrystalReportViewer1.ReportSource = report
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        report.Close()
+        report.Dispose()
     End Sub
 End Class

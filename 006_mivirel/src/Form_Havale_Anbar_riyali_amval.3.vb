@@ -361,6 +361,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         ' ShowDialog is modal, so this method returns only after the viewer closes.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
     End Sub
 
 

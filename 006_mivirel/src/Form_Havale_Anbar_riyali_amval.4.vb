@@ -117,6 +117,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
 
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
 
 
 

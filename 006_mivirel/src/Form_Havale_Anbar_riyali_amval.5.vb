@@ -354,6 +354,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
         Form_gozaresh.CrystalReportViewer1.ReportSource = obj
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        obj.Close()
+        obj.Dispose()
     End Sub
 
 End Class

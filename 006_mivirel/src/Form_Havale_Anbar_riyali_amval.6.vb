@@ -124,6 +124,9 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
     End Sub
 
     Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
