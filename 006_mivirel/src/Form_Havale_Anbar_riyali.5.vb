@@ -201,6 +201,8 @@ Partial Public Class Form_Havale_Anbar_riyali
             TextBox21.BackColor = If(mojodi < 0, Color.Red, Color.White)
             Return mojodi >= 0
         Catch ex As Exception
+            TextBox21.Clear()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Return False
         End Try
     End Function
