@@ -242,4 +242,31 @@ Public Class RequestTests
         Assert.Equal("1402/07/11", Accounts("select date_s from sanad1 where salmali=@p0 and code_s=2", CInt(Year)).ToString().Trim())
         Assert.Equal("1101:1000000:0|2101:0:1000000|3101:1000000:0|4101:0:1000000", String.Join("|", From g In {1, 2, 3, 4} Select Accounts("select code_h + ':' + cast(cast(mab_bad as int) as nvarchar(20)) + ':' + cast(cast(mab_bas as int) as nvarchar(20)) from sanad2 where salmali=@p0 and code_s=2 and code_g=@p1 and noe_atf=@p2", CInt(Year), g, "صورت تحویل")))
     End Sub
+
+    <Fact>
+    Public Sub HandoverLineEditKeepsTheLinkedCodesOfItsOtherAccountSets()
+        Records.Base()
+        Sql("delete from SoratjalaseTahvil1 where salmali=@p0", CInt(Year))
+        Sql("delete from SoratjalaseTahvil2 where salmali=@p0", CInt(Year))
+        ' Minutes 1 with one line whose second, third and fourth account sets carry linked codes
+        ' (v12, v13, v14), as the account picker leaves them; the first set has none (v21, v23, v24 are 0).
+        Sql("insert into SoratjalaseTahvil1 (salmali, code_a, code_g, date, sabt, falag, sum_k, sharh, noe) values (@p0, @p1, 1, '1402/07/10', 0, '0', 500000, '', 'b')", CInt(Year), Anbar)
+        Sql("insert into SoratjalaseTahvil2 (salmali, code_a, code_g, r, code_k, code_g_k, code_m_k, tadad, mab_v, noe, code_k_m, code_m_m, code_k_t, code_m_t, g1, g2, g3, g4, v12, v13, v14) values (@p0, @p1, 1, 1, 31, 3, 1, 1, 500000, 'b', 102, 1, 101, 1, 1, 2, 3, 4, 7, 8, 9)", CInt(Year), Anbar)
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_SoratjalaseTahvil)(Sub() Item(Main, "صToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox1", "1")
+                    ' The line's quantity is changed, which saves the line.
+                    Cell(CType(Member(f, "DataGridView1"), DataGridView), 0, 10, 2)
+                End Sub)
+        Finally
+            t.Stop()
+            ' The minutes window keeps the record it last showed; later tests start from a new one.
+            Forget("Form_SoratjalaseTahvil")
+        End Try
+        Assert.Equal(2, CInt(Sql("select tadad from SoratjalaseTahvil2 where salmali=@p0 and code_g=1 and r=1", CInt(Year))))
+        Assert.Equal("7:8:9", CStr(Sql("select cast(v12 as nvarchar(10)) + ':' + cast(v13 as nvarchar(10)) + ':' + cast(v14 as nvarchar(10)) from SoratjalaseTahvil2 where salmali=@p0 and code_g=1 and r=1", CInt(Year))))
+    End Sub
 End Class
