@@ -117,7 +117,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         Try
             ' shartsalmalideh is placed directly before "code_a", so it must be empty or end with
             ' "and".
-            dt = objDbfunctions.FunQry("SELECT r FROM  g_anbar2 (nolock) where  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & "  and  noe='b' order by r", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT DISTINCT r FROM  g_anbar2 (nolock) where  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & "  and  noe='b' order by r", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
 
