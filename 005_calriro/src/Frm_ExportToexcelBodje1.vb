@@ -25,7 +25,7 @@ Private Sub R_3A()
 
         FolderBrowserDialog1.SelectedPath = ""
         Dim DtHoze As DataTable
-        ' Only a save error whose message starts with "Cannot access" clears this flag. Any other
+        ' Any save error clears this flag. Any other
         ' outcome, including having no villages at all, ends with the success message.
         Dim TavanAdd As Boolean = True
         DtHoze = New DataTable
@@ -54,10 +54,12 @@ Private Sub R_3A()
 
                     Dim dtSalmaly As New DataTable
                     ' Picks the fiscal year that starts on salmali/01/01 for this village. If no
-                    ' row matches, id_salmali keeps its current value.
+                    ' row matches, the village is skipped.
                     dtSalmaly = objDbfunctions.FunQry("select code from  sal_mali   where shoro='" & set_data.salmali & "/01/01' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
                     If dtSalmaly.Rows.Count > 0 Then
                         set_data.id_salmali = Val(dtSalmaly.Rows(0)(0).ToString)
+                    Else
+                        GoTo jump
                     End If
 
                     Dim dt As New DataTable
@@ -196,20 +198,18 @@ h2:
                         Next
                         worksheet = Nothing
                         Try
-                            ' A drive root such as "C:\" already ends in a backslash. Replacing
-                            ' "\\" keeps the path from doubling the separator on later villages,
+                            ' A drive root such as "C:\" already ends in a backslash. Appending
+                            ' only when missing keeps the path from doubling the separator on later villages,
                             ' since SelectedPath is reassigned here.
                             If Len(FolderBrowserDialog1.SelectedPath) > 3 Then
-                                FolderBrowserDialog1.SelectedPath = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                                If Not FolderBrowserDialog1.SelectedPath.EndsWith("\") Then FolderBrowserDialog1.SelectedPath = FolderBrowserDialog1.SelectedPath & "\"
                             End If
 
                             ' Removes the "دهیاری " prefix and any slashes so the village name
                             ' forms a single file name inside the chosen folder.
                             app.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & Trim(DtHoze.Rows(k)(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - بودجه مصوب عمران " & NoeShahr & " سال " & SalmalyRe_Fr1.ToString & ".xlsx")
                         Catch ex As Exception
-                            If InStr(ex.Message, "Cannot access", CompareMethod.Text) = 1 Then
-                                TavanAdd = False
-                            End If
+                            TavanAdd = False
 
                         End Try
                         ' Runs even after a failed save, so the workbook is closed without saving.
