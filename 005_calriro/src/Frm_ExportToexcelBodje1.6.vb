@@ -174,10 +174,12 @@ Partial Public Class Frm_ExportToexcelBodje1
                 x_App.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & name_shercat.Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - بودجه مصوب درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx")
                 ShowMessage(1, "ارسال به ایکسل انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
             Catch ex As Exception
-                ' Only errors whose message starts with "Cannot access" are reported, usually
-                ' because the target file is open elsewhere. Other save errors pass silently.
+                ' Errors whose message starts with "Cannot access" get their own message, usually
+                ' because the target file is open elsewhere. Other save errors show their own text.
                 If InStr(ex.Message, "Cannot access") = 1 Then
                     ShowMessage(1, "فایل مورد نظر باز می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
+                Else
+                    ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
                 End If
             End Try
             Try
