@@ -91,9 +91,11 @@ Partial Public Class Frm_ExportToexcelBodje1
             Catch ex As Exception
 
                 ' A target file already open elsewhere shows up as a message starting with "Cannot
-                ' access".
+                ' access". Any other save error is shown with its own text.
                 If InStr(ex.Message, "Cannot access", CompareMethod.Text) = 1 Then
                     Pmsgbox.ShowMessage(1, "فایل مورد نظر باز می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
+                Else
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
                 End If
 
             End Try
