@@ -129,9 +129,9 @@ Partial Public Class Frm_ExportToexcelBodje1
                         Try
                             ' A path longer than 3 characters gets a trailing separator, while a
                             ' drive root already has one. On later iterations the path already
-                            ' ends in "\", so the Replace collapses the doubled separator.
+                            ' ends in "\", so none is added.
                             If Len(FolderBrowserDialog1.SelectedPath) > 3 Then
-                                FolderBrowserDialog1.SelectedPath = (FolderBrowserDialog1.SelectedPath & "\").Replace("\\", "\")
+                                If Not FolderBrowserDialog1.SelectedPath.EndsWith("\") Then FolderBrowserDialog1.SelectedPath = FolderBrowserDialog1.SelectedPath & "\"
                             End If
                             ' Slashes are removed from the municipality name because they would
                             ' act as path separators. The leading title word is also dropped.
