@@ -4,8 +4,8 @@ Partial Public Class Frm_ExportToexcelBodje1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Writes one workbook per registered rural municipality into the chosen folder. Only a save
-    ''' error whose message starts with "Cannot access" switches the final message to failure.
+    ''' Writes one workbook per registered rural municipality into the chosen folder. Any save
+    ''' error switches the final message to failure.
     ''' </summary>
     Sub R_8A()
         ' Cleared so the dialog starts fresh. The path is edited later in the loop, so a value
@@ -137,11 +137,7 @@ Partial Public Class Frm_ExportToexcelBodje1
                             ' act as path separators. The leading title word is also dropped.
                             Excel.ActiveWorkbook.SaveAs(FolderBrowserDialog1.SelectedPath & Trim(data_code_a.Rows(i).Item(5).ToString).Replace("دهیاری ", "").Replace("/", "").Replace("\", "") & " - اصلاحيه درآمد " & NoeShahr & " سال " & sal.ToString & ".xlsx")
                         Catch ex As Exception
-                            ' Text comparison makes the match case-insensitive. Other exceptions
-                            ' are caught without changing conteroller.
-                            If InStr(ex.Message, "Cannot access", CompareMethod.Text) = 1 Then
-                                conteroller = False
-                            End If
+                            conteroller = False
                         End Try
 
                         ' Closes without prompting, whether or not SaveAs succeeded.
@@ -163,7 +159,7 @@ Partial Public Class Frm_ExportToexcelBodje1
                 set_data.id_salmali = salmali
             End If
         End If
-        ' conteroller stays True unless a save hit a "Cannot access" error.
+        ' conteroller stays True unless a save failed.
         If conteroller = False Then
             Call Pmsgbox.ShowMessage(1, "ارسال به ایکسل انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
