@@ -100,9 +100,9 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
         Catch ex As Exception
 
         End Try
-        ' TextBox4 is refreshed only at the end of this handler, so this checks the total from
-        ' before the current edit against 12 digits.
-        If Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
+        ' TextBox4 is refreshed only at the end of this handler, so this starts from the total
+        ' before the current edit and swaps this row's previous line total (9) for its new one.
+        If Math.Abs(Val(Replace(TextBox4.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)) + Round(Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)), 2) * Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(8).Value)), 2))) > 999999999999 Then
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(8).Value = 0

@@ -75,8 +75,9 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
         Catch ex As Exception
         End Try
         ' TextBox4 holds the total from the previous refresh, which happens at the end of this
-        ' handler, so this check works on the total before this edit.
-        If Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
+        ' handler, so this check starts from the total before this edit and swaps this row's
+        ' previous line total (11) for its new one.
+        If Math.Abs(Val(Replace(TextBox4.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(11).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)), 4))) > 999999999999 Then
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(10).Value = 0
