@@ -446,14 +446,13 @@ Partial Public Class Form_Gabz_Anbar_riyali1
                         j = -1
                     End If
 
-                    If e.KeyCode = Windows.Forms.Keys.Tab Then
-                        Me.DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        Me.SaveToolStripButton.Select()
-
-                    End If
-
                 End If
+            End If
+            If e.KeyCode = Windows.Forms.Keys.Tab Then
+                Me.DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                Me.SaveToolStripButton.Select()
+
             End If
             ' check_tadad runs on every key release while any row is displayed, not only on Enter.
             If DataGridView1.DisplayedRowCount(True) > 0 Then
