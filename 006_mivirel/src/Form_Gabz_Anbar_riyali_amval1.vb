@@ -140,6 +140,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             If dt.Rows.Count > 0 Or dt1.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "شماره اموال تکراری می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 DataGridView1.CancelEdit()
+                DataGridView1.CurrentCell.Value = 0
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
             End If
