@@ -202,6 +202,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             TextBox3.Text = CStr(mojodi)
             Return mojodi >= 0
         Catch ex As Exception
+            TextBox3.Text = ""
             Return False
         End Try
     End Function
