@@ -155,6 +155,9 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             report.RecordSelectionFormula = "{g_anbar.salmali}=" & Val(codesalmali) & " and {g_anbar.noe}='a' and {g_anbar.code_g}=" & Val(TextBox1.Text) & " and {g_anbar.code_a}=" & Val(TextBox7.Text)
             Form_gozaresh.CrystalReportViewer1.ReportSource = report
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            report.Close()
+            report.Dispose()
         Catch ex As Exception
         End Try
     End Sub
