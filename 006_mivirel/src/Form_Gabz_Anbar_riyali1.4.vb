@@ -159,6 +159,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
             report.Close()
             report.Dispose()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
