@@ -198,6 +198,38 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub AnAssetNumberAlreadyReceivedIsNotKeptOnAnotherReceiptsLine()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String), taken As Integer
+        Dim t = Answer(seen)
+        Try
+            AssetReceipt()
+            taken = CInt(Sql("select sh_amval from g_anbar2 where salmali=@p0 and noe='b' and code_g=1", CInt(Year)))
+            ' A second desk, on which the user types the first desk's asset number.
+            Within(Of Form_Gabz_Anbar_riyali_amvalSanad1)(Sub() Item(Main, "قبضاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/04")
+                    SetText(f, "TextBox15", "خرید میز دوم")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, "21")
+                    Cell(Grid(f), 0, 5, 7)
+                    Cell(Grid(f), 0, 6, taken)
+                    Cell(Grid(f), 0, 9, 1)
+                    Cell(Grid(f), 0, 10, 900000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(seen, Function(s) s.Contains("شماره اموال تکراری"))
+        ' The second desk keeps a number of its own.
+        Dim second = CInt(Sql("select sh_amval from g_anbar2 where salmali=@p0 and noe='b' and code_g=2", CInt(Year)))
+        Assert.True(second > 0, String.Join(" / ", seen))
+        Assert.NotEqual(taken, second)
+    End Sub
+
+    <Fact>
     Public Sub GoodsIssueIsWrittenAndRegisteredWithItsTotal()
         Records.Base()
         ClearDocuments()
