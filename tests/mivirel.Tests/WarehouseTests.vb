@@ -230,6 +230,36 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub AGoodsReceiptLineThatTakesTheTotalPastTwelveDigitsIsRefusedNotTheNextLine()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/01")
+                    SetText(f, "TextBox15", "خرید سیمان")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    ' 100 x 10,000,000,000 = 1,000,000,000,000: thirteen digits.
+                    Cell(Grid(f), 0, 3, "11")
+                    Cell(Grid(f), 0, 8, 100)
+                    Cell(Grid(f), 0, 9, "10000000000")
+                    Cell(Grid(f), 1, 3, "11")
+                    Cell(Grid(f), 1, 8, 2)
+                    Cell(Grid(f), 1, 9, 3000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(seen, Function(s) s.Contains("12 رقم"))
+        ' The unit price that overflowed is refused on its own line; the next line is kept as typed.
+        Assert.Equal(0L, CLng(Sql("select mab_v from g_anbar2 where salmali=@p0 and noe='a' and code_g=1 and r=1", CInt(Year))))
+        Assert.Equal(1, CInt(Sql("select count(*) from g_anbar2 where salmali=@p0 and noe='a' and code_g=1 and code_k=11 and tadad=2 and mab_v=3000", CInt(Year))))
+    End Sub
+
+    <Fact>
     Public Sub GoodsIssueIsWrittenAndRegisteredWithItsTotal()
         Records.Base()
         ClearDocuments()
