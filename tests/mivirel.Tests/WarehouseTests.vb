@@ -230,6 +230,38 @@ Public Class WarehouseTests
     End Sub
 
     <Fact>
+    Public Sub TheAssetIssueMadeOnRegisteringAnAssetReceiptNumbersItsLinesFromOne()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String), issue As String = Nothing
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali_amvalSanad1)(Sub() Item(Main, "قبضاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/02")
+                    SetText(f, "TextBox15", "خرید میز")
+                    Press(Member(f, "TextBox15"), Keys.Enter)
+                    Cell(Grid(f), 0, 3, "21")
+                    Cell(Grid(f), 0, 5, 7)
+                    ' The desk is marked to be issued (havale_moshatgim) with the "select all" box.
+                    CallByName(Member(f, "CheckBoxX1"), "Checked", CallType.Let, True)
+                    Cell(Grid(f), 0, 9, 1)
+                    Cell(Grid(f), 0, 10, 800000)
+                    ' Registering opens the asset issue made from the marked line.
+                    Within(Of Form_Havale_Anbar_riyali_amval)(Sub() Click(f, "SaveToolStripButton"), Sub(h) issue = Txt(h, "TextBox1"))
+                End Sub)
+        Finally
+            t.Stop()
+            ' The issue, left unregistered, refuses to close and is only hidden, which leaves the
+            ' receipt's window disabled: both windows start afresh for the next tests.
+            Forget("Form_Havale_Anbar_riyali_amval")
+            Forget("Form_Gabz_Anbar_riyali_amvalSanad1")
+        End Try
+        Assert.Equal("1", issue)
+        Assert.Equal(1, CInt(Sql("select min(r) from havale_a2 where salmali=@p0 and noe='b' and sh_gabz=1", CInt(Year))))
+    End Sub
+
+    <Fact>
     Public Sub AGoodsReceiptLineThatTakesTheTotalPastTwelveDigitsIsRefusedNotTheNextLine()
         Records.Base()
         ClearDocuments()
