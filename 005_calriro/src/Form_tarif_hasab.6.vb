@@ -152,14 +152,14 @@ Partial Public Class Form_tarif_hasab
             reset_moein()
         End If
         If TabControl1.SelectedTab.Name = "TabItem5" Then
-            If code_g < 1 Or code_k < 0 Or code_m < 0 Or Trim(TextBoxX8.Text) = "" Then
+            If code_g < 1 Or code_k < 1 Or code_m < 0 Or Trim(TextBoxX8.Text) = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا حساب والد را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
             reset_tafsili()
         End If
         If TabControl1.SelectedTab.Name = "TabItem22" Then
-            If code_g < 1 Or code_k < 0 Or code_m < 0 Or code_t < 0 Or Trim(TextBoxX12.Text) = "" Then
+            If code_g < 1 Or code_k < 1 Or code_m < 0 Or code_t < 0 Or Trim(TextBoxX12.Text) = "" Then
                 Pmsgbox.ShowMessage(1, "لطفا حساب والد را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
