@@ -392,10 +392,11 @@ Partial Public Class Form_tarif_hasab
                         Try
                             cmd_bm.ExecuteNonQuery()
                             ' Runs once for each bank row inserted, and its exceptions are
-                            ' swallowed along with the insert's.
+                            ' reported along with the insert's.
                             Call sabt_tanzimatfish()
 
                         Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
 
                     End If
