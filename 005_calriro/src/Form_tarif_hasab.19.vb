@@ -188,9 +188,9 @@ Partial Public Class Form_tarif_hasab
         If TabControl1.SelectedTabIndex = 4 Then
             Form_AddressAll.g = code_g
             Form_AddressAll.k = code_k
-            Form_AddressAll.m = code_t
-            Form_AddressAll.t1 = Val(TextBoxX1.Text)
-            Form_AddressAll.t2 = 0
+            Form_AddressAll.m = code_m
+            Form_AddressAll.t1 = code_t
+            Form_AddressAll.t2 = Val(TextBoxX1.Text)
             Form_AddressAll.v1 = 0
             Form_AddressAll.v2 = 0
         End If
