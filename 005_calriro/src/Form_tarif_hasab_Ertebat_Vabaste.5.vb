@@ -51,6 +51,7 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste
                     Try
                         bulkCopy.WriteToServer(dt3)
                     Catch ex As Exception
+                        Throw
                     End Try
 
                 Finally
@@ -70,7 +71,7 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste
                 Next
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
