@@ -335,7 +335,7 @@ Partial Public Class Form_tarif_hasab
             TextBoxX1.Clear()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.DefaultButton1)
         End Try
 
     End Sub
