@@ -26,6 +26,34 @@ Public Class ChartTests
             Leave(main)
         End Try
     End Sub
+    ' On the second-level detail tab, "آدرس" keeps the address under the account typed there: its
+    ' ledger, its detail and its own code (m, t1, t2), as deleting the account looks for it.
+    <Fact>
+    Public Sub SecondLevelDetailAddressIsKeptUnderItsAccount()
+        Dim main = MainWindow()
+        Try
+            Account(Year, "حساب آزمون", 1, 1, 1, 2)
+            Exec("delete from AddressAll where g=1 and k=1 and code_dy='0'")
+            Dim seen = Working(Item(main, "تعریفسرفصلهایحسابداریToolStripMenuItem"), "Form_tarif_hasab",
+                               Sub(f)
+                                   For Each level In {({"DataGridView1", 1}), ({"DataGridView2", 1}), ({"DataGridView3", 1}), ({"DataGridView4", 2})}
+                                       Choose(Ctl(Of DataGridView)(f, CStr(level(0))), Function(r) Val(r.Cells(0).Value & "") = CInt(level(1)))
+                                   Next
+                                   TypeIn(f, "TextBoxX1", "3")
+                                   Working(New Action(Sub() Raise(Ctl(Of Control)(f, "Address"), "OnClick", EventArgs.Empty)), "Form_AddressAll",
+                                           Sub(a)
+                                               TypeIn(a, "te1", "نشانی آزمون")
+                                               Press(a, "ButtonSabt")
+                                           End Sub)
+                               End Sub)
+            Dim saved = Query("select m,t1,t2 from AddressAll where g=1 and k=1 and name=N'نشانی آزمون' and salmali=@y and code_dy='0'", args:={"@y", Year})
+            Assert.True(saved.Rows.Count = 1, String.Join(" / ", seen))
+            Assert.Equal({"1", "2", "3"}, saved.Rows(0).ItemArray.Select(Function(v) CStr(Val(v.ToString()))).ToArray())
+        Finally
+            Exec("delete from AddressAll where g=1 and k=1 and code_dy='0'")
+            Leave(main)
+        End Try
+    End Sub
     ' With cost centres turned on in the settings, "تعریف مراکز هزینه" opens the related accounts
     ' on the year's groups; double clicking a group and typing a sub-group saves it under that
     ' group in the organisation's years.
