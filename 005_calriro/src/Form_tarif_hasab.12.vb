@@ -352,6 +352,7 @@ Partial Public Class Form_tarif_hasab
                         Try
                             com2.ExecuteNonQuery()
                         Catch exx As Exception
+                            ShowMessage(1, exx.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
                     End If
                 End Try
