@@ -263,7 +263,9 @@ Partial Public Class Form_tarif_hasab
                     Else
                         utestcmd.Parameters.AddWithValue("@code_h", Trim(code_hasab(code_g, code_k, code_m, 0, 0)))
                     End If
-                    utestcmd.ExecuteNonQuery()
+                    If utestcmd.ExecuteNonQuery() = 0 Then
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    End If
                 End Try
             End If
             If CheckBox1.Checked = False Then

@@ -348,7 +348,9 @@ countmJ:
                             cmdtl1.Parameters.AddWithValue("@code_h", Trim(code_hasab(code_g, code_k, code_m, code_t, Trim(TextBoxX1.Text))))
                         End If
                         cmdtl1.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
-                        cmdtl1.ExecuteNonQuery()
+                        If cmdtl1.ExecuteNonQuery() = 0 Then
+                            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        End If
                     End Try
                 End If
                 ' Runs for every year in dtُُSal, for this village only (also with CheckBox1 checked: the

@@ -320,8 +320,8 @@ Partial Public Class Form_tarif_hasab
                     cmd2.Parameters.AddWithValue("@code_boje", Trim(TextBoxX14.Text))
                     cmd2.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
                     ' An insert that throws for any reason is taken to mean the row exists and
-                    ' becomes an update. An exception from that update is not caught here and
-                    ' leaves the method.
+                    ' becomes an update; when no row is there, the insert's error is reported. An
+                    ' exception from that update is not caught here and leaves the method.
                     Try
                         cmd2.ExecuteNonQuery()
 
@@ -349,7 +349,9 @@ Partial Public Class Form_tarif_hasab
                         End If
                         cmd222.Parameters.AddWithValue("@DateSabt", set_data.date_roze)
                         cmd222.Parameters.AddWithValue("@code_t", Trim(TextBoxX1.Text))
-                        cmd222.ExecuteNonQuery()
+                        If cmd222.ExecuteNonQuery() = 0 Then
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        End If
                     End Try
                 End If
             Next
