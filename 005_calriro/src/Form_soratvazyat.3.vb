@@ -52,6 +52,7 @@ Partial Public Class Form_soratvazyat
 
                     Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از برگه  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     date_s = date_r
+                    TextBox2.Text = date_r
                     TextBox2.SelectAll()
                     Exit Function
                 End If
@@ -63,6 +64,7 @@ Partial Public Class Form_soratvazyat
 
                     Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از برگه  بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     date_s = date_r
+                    TextBox2.Text = date_r
                     TextBox2.SelectAll()
                     Exit Function
                 End If
