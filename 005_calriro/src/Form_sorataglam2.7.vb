@@ -240,10 +240,15 @@ Partial Public Class Form_sorataglam2
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = r
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
                 Else
                     r.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                r.Close()
+                r.Dispose()
             End Try
 
 
