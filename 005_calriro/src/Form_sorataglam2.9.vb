@@ -141,12 +141,16 @@ Partial Public Class Form_sorataglam2
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = cr
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
                 Else
                     ' One copy, uncollated, pages 1 through 1000.
                     cr.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
                 Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                cr.Close()
+                cr.Dispose()
             End Try
 
         End If
@@ -248,11 +252,15 @@ Partial Public Class Form_sorataglam2
                 If noechap = 0 Then
                     Form_gozaresh.CrystalReportViewer1.ReportSource = cr
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
                 Else
                     cr.PrintToPrinter(1, False, 1, 1000)
                 End If
             Catch ex As Exception
                 Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Finally
+                cr.Close()
+                cr.Dispose()
             End Try
 
         End If

@@ -158,6 +158,9 @@ Partial Public Class Form_soratvazyat
         obj_gov.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(id_salmali) & " and {soratVazyat1.code_s}=" & Val(TextBox1.Text) & " and {soratVazyat1.code_a}='" & Trim(code_a) & "' and {soratVazyat1.code_sh}='" & Trim(code_sh) & "' and {soratVazyat1.code_b}='" & Trim(code_b) & "' and {soratVazyat1.code_da}='" & Trim(code_da) & "' and {soratVazyat1.code_dy}='" & Trim(code_dy) & "'"
         Form_gozaresh.CrystalReportViewer1.ReportSource = obj_gov
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        obj_gov.Close()
+        obj_gov.Dispose()
 
 
     End Sub
@@ -292,6 +295,9 @@ Partial Public Class Form_soratvazyat
         rp.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(id_salmali) & " and {soratVazyat1.code_s}=" & Val(TextBox1.Text) & " and {soratVazyat1.code_a}='" & Trim(code_a) & "' and {soratVazyat1.code_sh}='" & Trim(code_sh) & "' and {soratVazyat1.code_b}='" & Trim(code_b) & "' and {soratVazyat1.code_da}='" & Trim(code_da) & "' and {soratVazyat1.code_dy}='" & Trim(code_dy) & "'"
         Form_gozaresh.CrystalReportViewer1.ReportSource = rp
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rp.Close()
+        rp.Dispose()
     End Sub
 
     Private Sub CopyToolStripButton_Click(sender As Object, e As EventArgs) Handles CopyToolStripButton.Click

@@ -320,5 +320,8 @@ Partial Public Class Form_soratvazyat
         g.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(set_data.id_salmali) & " and {soratVazyat1.code_s}=" & Val(TextBox1.Text) & " and {soratVazyat1.code_a}='" & Trim(set_data.code_a) & "' and {soratVazyat1.code_sh}='" & Trim(set_data.code_sh) & "' and {soratVazyat1.code_b}='" & Trim(set_data.code_b) & "' and {soratVazyat1.code_da}='" & Trim(set_data.code_da) & "' and {soratVazyat1.code_dy}='" & Trim(set_data.code_dy) & "'"
         Form_gozaresh.CrystalReportViewer1.ReportSource = g
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        g.Close()
+        g.Dispose()
     End Sub
 End Class

@@ -101,6 +101,9 @@ Partial Public Class Form_soratvazyat
             rptdoc.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(id_salmali & "") & " and {soratVazyat1.code_s}=" & Val(Me.TextBox1.Text & "") & " and {soratVazyat1.code_a}='" & Trim(code_a) & "' and {soratVazyat1.code_sh}='" & Trim(code_sh) & "' and {soratVazyat1.code_b}='" & Trim(code_b) & "' and {soratVazyat1.code_da}='" & Trim(code_da) & "' and {soratVazyat1.code_dy}='" & Trim(code_dy) & "'"
             Form_gozaresh.CrystalReportViewer1.ReportSource = rptdoc
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rptdoc.Close()
+            rptdoc.Dispose()
         End If
         If formatsoratmajles = 1 Then
 
@@ -176,6 +179,9 @@ Partial Public Class Form_soratvazyat
             rptdoc.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(id_salmali & "") & " and {soratVazyat1.code_s}=" & Val(Me.TextBox1.Text & "") & " and {soratVazyat1.code_a}='" & Trim(code_a & "") & "' and {soratVazyat1.code_sh}='" & Trim(code_sh & "") & "' and {soratVazyat1.code_b}='" & Trim(code_b & "") & "' and {soratVazyat1.code_da}='" & Trim(code_da & "") & "' and {soratVazyat1.code_dy}='" & Trim(code_dy & "") & "'"
             Form_gozaresh.CrystalReportViewer1.ReportSource = rptdoc
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rptdoc.Close()
+            rptdoc.Dispose()
         End If
     End Sub
 
@@ -293,6 +299,9 @@ Partial Public Class Form_soratvazyat
         rptdoc.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(id_salmali & "") & " and {soratVazyat1.code_s}=" & Val(Me.TextBox1.Text & "") & " and {soratVazyat1.code_a}='" & Trim(code_a & "") & "' and {soratVazyat1.code_sh}='" & Trim(code_sh & "") & "' and {soratVazyat1.code_b}='" & Trim(code_b & "") & "' and {soratVazyat1.code_da}='" & Trim(code_da & "") & "' and {soratVazyat1.code_dy}='" & Trim(code_dy & "") & "'"
         Form_gozaresh.CrystalReportViewer1.ReportSource = rptdoc
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rptdoc.Close()
+        rptdoc.Dispose()
     End Sub
 
     ''' <summary>

@@ -159,6 +159,9 @@ Partial Public Class Form_soratvazyat
         repo.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(set_data.id_salmali) & " and {soratVazyat1.code_s}=" & Val(TextBox1.Text) & " and {soratVazyat1.code_a}='" & Trim(set_data.code_a) & "' and {soratVazyat1.code_sh}='" & Trim(set_data.code_sh) & "' and {soratVazyat1.code_b}='" & Trim(set_data.code_b) & "' and {soratVazyat1.code_da}='" & Trim(set_data.code_da) & "' and {soratVazyat1.code_dy}='" & Trim(set_data.code_dy) & "'"
         My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = repo
         My.Forms.Form_gozaresh.ShowDialog()
+        My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        repo.Close()
+        repo.Dispose()
     End Sub
 
     Private Sub گـواهيانجامكـارToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles گـواهيانجامكـارToolStripMenuItem.Click
@@ -250,6 +253,9 @@ Partial Public Class Form_soratvazyat
         repo.RecordSelectionFormula = "{soratVazyat1.salmali}=" & Trim(set_data.id_salmali) & " and {soratVazyat1.code_s}=" & Val(TextBox1.Text) & " and {soratVazyat1.code_a}='" & Trim(set_data.code_a) & "' and {soratVazyat1.code_sh}='" & Trim(set_data.code_sh) & "' and {soratVazyat1.code_b}='" & Trim(set_data.code_b) & "' and {soratVazyat1.code_da}='" & Trim(set_data.code_da) & "' and {soratVazyat1.code_dy}='" & Trim(set_data.code_dy) & "'"
         My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = repo
         My.Forms.Form_gozaresh.ShowDialog()
+        My.Forms.Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        repo.Close()
+        repo.Dispose()
     End Sub
 
 End Class
