@@ -131,13 +131,14 @@ Partial Public Class Form_sorataglam2
                 Try
                     Comm2.ExecuteNonQuery()
                 Catch ex As Exception
+                    ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End Try
                 Dim Comm_Sanadhazineh As New SqlClient.SqlCommand
                 Comm_Sanadhazineh.Connection = ClsFunction.setcon
                 ' Cost-centre entries use the same row number r, so they are shifted by the same
-                ' rule to stay with their item rows. If either update throws, the handler returns
-                ' silently before the insert.
+                ' rule to stay with their item rows. If either update throws, its error is shown and
+                ' the handler returns before the insert.
                 Comm_Sanadhazineh.CommandText = " update sanad2markazhazines set r= r+1  where code_s=@code_s and salmali=@salmali and r>=@r and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy"
                 Comm_Sanadhazineh.CommandType = CommandType.Text
                 Comm_Sanadhazineh.Parameters.AddWithValue("@code_s", TextBox1.Text)
@@ -151,6 +152,7 @@ Partial Public Class Form_sorataglam2
                 Try
                     Comm_Sanadhazineh.ExecuteNonQuery()
                 Catch ex As Exception
+                    ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End Try
 
