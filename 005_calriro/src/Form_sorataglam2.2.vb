@@ -276,10 +276,11 @@ Partial Public Class Form_sorataglam2
                 ShowMessage(1, "برگه شماره " & TextBox1.Text & " ثبت شده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
-        ' This runs after a delete, a declined prompt or a swallowed exception. It does not run
-        ' after the single-row message, which exits the handler.
+        ' This runs after a delete or a declined prompt. It does not run after the single-row
+        ' message or a failed delete, which exit the handler.
         sabt1()
         enter_moshkhat()
 
