@@ -118,6 +118,9 @@ Partial Public Class Form_soratvazyat
 
             End Try
             Dim crs As New DataSetSoratRiz
+            ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+            ' may be longer); it loads as it did, and only a failed query stops the report.
+            crs.EnforceConstraints = False
 
             Dim SDAdeh As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             AddSoratParameters(SDAdeh.SelectCommand)
@@ -125,6 +128,8 @@ Partial Public Class Form_soratvazyat
             Try
                 SDAdeh.Fill(crs.Tables("dehyari"))
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
             Dim sdaSorasVazyat1 As New SqlClient.SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -201,6 +206,9 @@ Partial Public Class Form_soratvazyat
 
         End Try
         Dim crs As New DataSetSoratRiz
+        ' A row may break the typed set's limits (a new sheet leaves chek empty, an account's code_h
+        ' may be longer); it loads as it did, and only a failed query stops the report.
+        crs.EnforceConstraints = False
 
         Dim SDAdeh As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
         AddSoratParameters(SDAdeh.SelectCommand)
@@ -208,7 +216,8 @@ Partial Public Class Form_soratvazyat
         Try
             SDAdeh.Fill(crs.Tables("dehyari"))
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         Dim sdaSorasVazyat1 As New SqlClient.SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
