@@ -13,10 +13,11 @@ Partial Public Class Form_soratvazyat
             Dim G As New GabzResidAnbar()
             Try
                 ' The shared connection is opened only when Closed and left open, so the fills
-                ' below reuse it. If opening fails here, each Fill opens and closes the connection
-                ' itself.
+                ' below reuse it. If opening fails here, the error is shown and nothing is printed.
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Dim ds As New DataSetSoratRiz
             Dim da As New SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -101,6 +102,8 @@ Partial Public Class Form_soratvazyat
             Try
                 If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Dim ds As New DataSetSoratRiz
             Dim da As New SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
@@ -262,6 +265,8 @@ Partial Public Class Form_soratvazyat
         Try
             If Fensaro.set_data.con.State = ConnectionState.Closed Then Fensaro.set_data.con.Open()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         Dim ds As New DataSetSoratRiz
         Dim da1 As New SqlDataAdapter(" select  * from  soratVazyat1  where     code_s=@code_s  and   salmali=@salmali  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
