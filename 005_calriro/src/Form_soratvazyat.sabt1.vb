@@ -46,6 +46,7 @@ Partial Public Class Form_soratvazyat
                            "@mab_peyman", Val(TextBoxX4.Text.Replace(",", "").Replace("،", "")))
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
