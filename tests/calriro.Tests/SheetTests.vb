@@ -34,4 +34,32 @@ Public Class SheetTests
             Leave(main)
         End Try
     End Sub
+    ' Enter in a status statement's contractor box (Form_soratvazyat) left empty is refused with
+    ' the message, and the statement keeps the contractor it was saved with.
+    <Fact>
+    Public Sub EmptyContractorKeepsTheStatementsContractor()
+        Const sheet As Integer = 9603
+        Dim ids As Object() = {"@y", Year, "@s", sheet, "@d", ThisShamsiYear & "/01/15"}
+        Dim clean As String = "delete from soratVazyat1 where salmali=@y and code_s=@s and code_dy='0'; delete from soratVazyat2 where salmali=@y and code_s=@s and code_dy='0'"
+        Dim main = MainWindow()
+        Dim seen As New List(Of String)
+        Try
+            Exec(clean, args:=ids)
+            Exec("insert into soratVazyat1 (salmali,code_s,date_s,sharh,code_h,code_g,code_k,code_m,code_t,code_t2,IdSanad,RSanad,mab_peyman,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,@d,N'تعمیر ساختمان','301001',3,1,1,0,0,NULL,0,250000,'0','0','0','0','0')", args:=ids)
+            Exec("insert into soratVazyat2 (salmali,code_s,r,mab_bad,sharh_articl,code_a,code_sh,code_b,code_da,code_dy) values (@y,@s,1,0,N'','0','0','0','0','0')", args:=ids)
+            seen.AddRange(Working(Item(main, "صورتوضعیتToolStripMenuItem"), "Form_soratvazyat",
+                                  Sub(f)
+                                      Ctl(Of Control)(f, "TextBox1").Text = sheet.ToString()
+                                      Dim contractor = Ctl(Of Control)(f, "TIdBank")
+                                      seen.Add("shown: " & contractor.Text)
+                                      contractor.Text = ""
+                                      Key(contractor, Keys.Enter)
+                                  End Sub))
+            Dim code_h As String = Query("select code_h from soratVazyat1 where salmali=@y and code_s=@s and code_dy='0'", args:=ids).Rows(0)(0).ToString().Trim()
+            Assert.True(code_h = "301001", code_h & " / " & String.Join(" / ", seen))
+        Finally
+            Exec(clean, args:=ids)
+            Leave(main)
+        End Try
+    End Sub
 End Class
