@@ -52,7 +52,7 @@ Partial Public Class Form_yafte_sanad_kol
             '--------------------vabaste1-----------------------------
 
             Try
-                If Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 And Val(Form_search_sanad_kol.t3.Text) > 0 Then
+                If Val(Form_search_sanad_kol.TextBox9.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 And Val(Form_search_sanad_kol.t3.Text) > 0 Then
                     ' Lower bound on the linked sub-account, compared as the tuple (code_goroh,
                     ' code_zirgoroh, code_m1, code_m2, code_m3) in the same way as s1. Only the
                     ' deepest filled level is inclusive.
@@ -70,7 +70,7 @@ Partial Public Class Form_yafte_sanad_kol
                 End If
                 '------------------vabaste2------------------------
 
-                If Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 And Val(Form_search_sanad_kol.t6.Text) > 0 Then
+                If Val(Form_search_sanad_kol.TextBox11.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 And Val(Form_search_sanad_kol.t6.Text) > 0 Then
                     ' Upper bound on the linked sub-account, the mirror of s_vabaste1, inclusive
                     ' at its deepest filled level.
                     s_vabaste2 = " and (( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh <" & Val(Form_search_sanad_kol.TextBoxX4.Text) & ") or  ( sanad2.code_goroh <" & Val(Form_search_sanad_kol.TextBox11.Text) & ") or ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 < " & Val(Form_search_sanad_kol.t5.Text) & " )or ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 < " & Val(Form_search_sanad_kol.t4.Text) & "  )or ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 = " & Val(Form_search_sanad_kol.t5.Text) & " and  sanad2.code_m3 <= " & Val(Form_search_sanad_kol.t6.Text) & ")) "

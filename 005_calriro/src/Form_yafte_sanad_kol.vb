@@ -85,8 +85,8 @@ Partial Class Form_yafte_sanad_kol
                     s_vabaste1 = ""
                 End If
                 ' Upper sub-account bound, the mirror of s_vabaste1. Its deepest branch is
-                ' chosen without testing TextBox11.
-                If Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 And Val(Form_search_sanad_kol.t6.Text) > 0 Then
+                ' chosen from TextBox11, TextBoxX4, t4, t5 and t6.
+                If Val(Form_search_sanad_kol.TextBox11.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 And Val(Form_search_sanad_kol.t6.Text) > 0 Then
                     s_vabaste2 = " and (( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh <" & Val(Form_search_sanad_kol.TextBoxX4.Text) & ") or " & " ( sanad2.code_goroh <" & Val(Form_search_sanad_kol.TextBox11.Text) & ") or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 < " & Val(Form_search_sanad_kol.t5.Text) & " )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 < " & Val(Form_search_sanad_kol.t4.Text) & "  )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox11.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX4.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t4.Text) & " and  sanad2.code_m2 = " & Val(Form_search_sanad_kol.t5.Text) & " and  sanad2.code_m3 <= " & Val(Form_search_sanad_kol.t6.Text) & ")) "
 
                 ElseIf Val(Form_search_sanad_kol.TextBox11.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX4.Text) > 0 And Val(Form_search_sanad_kol.t4.Text) > 0 And Val(Form_search_sanad_kol.t5.Text) > 0 Then
