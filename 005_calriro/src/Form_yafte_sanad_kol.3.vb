@@ -157,13 +157,13 @@ Partial Public Class Form_yafte_sanad_kol
             If Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items(1)) Then
 
                 ' The three status choices line up with the noesanad column of the query. Item 1
-                ' is sabt_m not set, item 2 is sabt_m set without sabt_g, and item 3 is both set.
-                s9 = " and sanad1.sabt_m <> 1 "
+                ' is neither set, item 2 is sabt_m set without sabt_g, and item 3 is sabt_g set.
+                s9 = " and sanad1.sabt_m <> 1  and sanad1.sabt_g<>1 "
 
             ElseIf Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items(2)) Then
                 s9 = " and sanad1.sabt_m = 1  and sanad1.sabt_g<>1"
             ElseIf Trim(Form_search_sanad_kol.ComboBox2.Text) = Trim(Form_search_sanad_kol.ComboBox2.Items(3)) Then
-                s9 = " and sanad1.sabt_m=1 and sanad1.sabt_g=1  "
+                s9 = " and sanad1.sabt_g=1  "
             Else
                 s9 = ""
 
