@@ -23,8 +23,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Try
             TextBox1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView1.CurrentRow.Cells(3).Value)
-            CheckBoxX1.Checked = Trim(DataGridView1.CurrentRow.Cells(2).Value)
+            TextBox3.Text = Trim(DataGridView1.CurrentRow.Cells(3).Value & "")
+            CheckBoxX1.Checked = (Trim(DataGridView1.CurrentRow.Cells(2).Value & "") <> "") AndAlso Trim(DataGridView1.CurrentRow.Cells(2).Value & "")
             DataGridView1.CurrentRow.Selected = True
         Catch ex As Exception
         End Try

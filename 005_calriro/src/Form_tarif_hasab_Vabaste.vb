@@ -49,8 +49,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Try
             TextBox1.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView3.CurrentRow.Cells(3).Value)
-            CheckBoxX1.Checked = Trim(DataGridView3.CurrentRow.Cells(2).Value)
+            TextBox3.Text = Trim(DataGridView3.CurrentRow.Cells(3).Value & "")
+            CheckBoxX1.Checked = (Trim(DataGridView3.CurrentRow.Cells(2).Value & "") <> "") AndAlso Trim(DataGridView3.CurrentRow.Cells(2).Value & "")
             DataGridView3.CurrentRow.Selected = True
         Catch ex As Exception
 
@@ -61,8 +61,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Try
             TextBox1.Text = Trim(DataGridView4.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView4.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView4.CurrentRow.Cells(3).Value)
-            CheckBoxX1.Checked = Trim(DataGridView4.CurrentRow.Cells(2).Value)
+            TextBox3.Text = Trim(DataGridView4.CurrentRow.Cells(3).Value & "")
+            CheckBoxX1.Checked = (Trim(DataGridView4.CurrentRow.Cells(2).Value & "") <> "") AndAlso Trim(DataGridView4.CurrentRow.Cells(2).Value & "")
             DataGridView4.CurrentRow.Selected = True
         Catch ex As Exception
 
@@ -73,8 +73,8 @@ Partial Public Class Form_tarif_hasab_Vabaste
         Try
             TextBox1.Text = Trim(DataGridView5.CurrentRow.Cells(0).Value)
             TextBox2.Text = Trim(DataGridView5.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView5.CurrentRow.Cells(3).Value)
-            CheckBoxX1.Checked = Trim(DataGridView5.CurrentRow.Cells(2).Value)
+            TextBox3.Text = Trim(DataGridView5.CurrentRow.Cells(3).Value & "")
+            CheckBoxX1.Checked = (Trim(DataGridView5.CurrentRow.Cells(2).Value & "") <> "") AndAlso Trim(DataGridView5.CurrentRow.Cells(2).Value & "")
             DataGridView5.CurrentRow.Selected = True
         Catch ex As Exception
 
