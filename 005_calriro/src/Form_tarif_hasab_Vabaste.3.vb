@@ -18,7 +18,11 @@ Partial Public Class Form_tarif_hasab_Vabaste
         ' At the first level, code_m is taken from the text box. Deletion is refused while any row
         ' under it has code_m1 > 0, so only childless entries are removed.
         If TabControl1.SelectedTab.Name = "TabItem2" Then
-            code_m = Trim(TextBox1.Text)
+            If Not Integer.TryParse(Trim(TextBox1.Text), code_m) Then
+                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox1.Focus()
+                Exit Sub
+            End If
             ' code_m1=0 limits the voucher check to rows recorded at exactly this first level.
             sh = " and code_m1=0 " : shd = " and code_m1d=0 "
             dtab = objDbfunctions.FunQry("SELECT top(1) code_groh from zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and   code_m='" & code_m & "' and  code_m1>0  and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
@@ -50,7 +54,11 @@ Partial Public Class Form_tarif_hasab_Vabaste
         If TabControl1.SelectedTab.Name = "TabItem4" Then
             ' code_m and code_m1 are carried over from earlier selections. Only code_m2 is read
             ' here.
-            code_m2 = Trim(TextBox1.Text)
+            If Not Integer.TryParse(Trim(TextBox1.Text), code_m2) Then
+                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox1.Focus()
+                Exit Sub
+            End If
             sh = " and code_m3=0   and code_m1='" & code_m1 & "'   and code_m2='" & code_m2 & "'   "
             shd = " and code_m3d=0  and code_m1d='" & code_m1 & "'    and code_m2d='" & code_m2 & "'    "
 
@@ -64,7 +72,11 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
         ' No child check here, since code_m3 is the deepest of the four levels.
         If TabControl1.SelectedTab.Name = "TabItem5" Then
-            code_m3 = Trim(TextBox1.Text)
+            If Not Integer.TryParse(Trim(TextBox1.Text), code_m3) Then
+                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox1.Focus()
+                Exit Sub
+            End If
             sh = " and code_m3='" & code_m3 & "'   and code_m1='" & code_m1 & "'   and code_m2='" & code_m2 & "'   "
             shd = " and code_m3d='" & code_m3 & "'  and code_m1d='" & code_m1 & "'    and code_m2d='" & code_m2 & "'    "
         End If
