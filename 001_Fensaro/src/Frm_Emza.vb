@@ -173,7 +173,9 @@ Public Class Frm_Emza
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
         Dim handler As New TwainHandler
         Try
-            IO.File.Delete(AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "*.*")
+            For Each f As String In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory & "Scan")
+                IO.File.Delete(f)
+            Next
         Catch ex As Exception
         End Try
         handler.FilePath = AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "a.jpg"
