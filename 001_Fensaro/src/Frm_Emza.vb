@@ -222,9 +222,11 @@ Public Class Frm_Emza
             If Slider1.Value = 50 Then
                 set_pic1(mg)
             Else
-                ' Each step away from 50 adds 10 pixels to both sides. With a 358x179 baseline,
-                ' value 60 gives 458x279, so the aspect ratio is not kept.
-                crobPictureBox.Size = New Size(h_wide + (Slider1.Value - 50) * 10, h_high + (Slider1.Value - 50) * 10)
+                ' Each step away from 50 adds 10 pixels of width, and the height follows the
+                ' image's aspect ratio. A 358-wide baseline for a 1000x500 image at value 60 gives
+                ' 458x229.
+                Dim w As Integer = h_wide + (Slider1.Value - 50) * 10
+                crobPictureBox.Size = New Size(w, CInt(w * crobPictureBox.Image.Height / crobPictureBox.Image.Width))
             End If
         Catch ex As Exception
         End Try
