@@ -8,7 +8,7 @@ Public Class Form_zamayemD1
     Private Sub Form_zamayemA_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         For i As Integer = 0 To (GridEX1.RowCount - 1)
             Dim Img() As Byte
-            Dim readPath As String = Buffer & "\temp\" & Fensaro.set_data.IdKarbar & "\" & Trim((dt.Rows(i).Item(3).ToString)) & " - " & Trim((dt.Rows(i).Item(0).ToString)) & "." & Trim((dt.Rows(i).Item(2).ToString))
+            Dim readPath As String = Buffer & "\temp\" & Fensaro.set_data.IdKarbar & "\" & (code_sform) & " - " & Trim((dt.Rows(i).Item(3).ToString)) & " - " & Trim((dt.Rows(i).Item(0).ToString)) & "." & Trim((dt.Rows(i).Item(2).ToString))
             If Not IsInsideFolder(Buffer & "\temp\" & Fensaro.set_data.IdKarbar, readPath) Then Continue For
             Try
                 Img = System.IO.File.ReadAllBytes(readPath)
