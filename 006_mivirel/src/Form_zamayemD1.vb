@@ -17,7 +17,7 @@ Public Class Form_zamayemD1
             End Try
             Dim cmd As New SqlCommand
             cmd.Connection = Form_voroda.con
-            cmd.CommandText = "update zamayemA set name=@name where  Noe=@Noe and  code_s =" & Val(code_sform) & " and salmali=@salmali and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' and id=" & Val((GridEX1.CurrentRow.Cells(2).Value).ToString) & " "
+            cmd.CommandText = "update zamayemA set name=@name where  Noe=@Noe and  code_s =" & Val(code_sform) & " and salmali=@salmali and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0' and id=" & Val((dt.Rows(i).Item(3)).ToString) & " "
             cmd.Parameters.AddWithValue("@name", Img)
             cmd.Parameters.AddWithValue("@Noe", Noe)
             cmd.Parameters.AddWithValue("@salmali", codesalmali)
