@@ -184,8 +184,8 @@ Public Class Form_zamayemD1
 
 
         Try
-            Dim killPath As String = Buffer & "\Wallpaper\" & Trim((GridEX1.CurrentRow.Cells(2).Value).ToString) & " - " & Trim(((GridEX1.CurrentRow.Cells(0).Value).ToString)) & "." & Trim(((GridEX1.CurrentRow.Cells(1).Value).ToString))
-            If IsInsideFolder(Buffer & "\Wallpaper", killPath) Then
+            Dim killPath As String = Buffer & "\temp\" & Fensaro.set_data.IdKarbar & "\" & (code_sform) & " - " & Trim((GridEX1.CurrentRow.Cells(2).Value).ToString) & " - " & Trim(((GridEX1.CurrentRow.Cells(0).Value).ToString)) & "." & Trim(((GridEX1.CurrentRow.Cells(1).Value).ToString))
+            If IsInsideFolder(Buffer & "\temp\" & Fensaro.set_data.IdKarbar, killPath) Then
                 Kill(killPath)
             End If
         Catch ex As Exception
