@@ -207,7 +207,7 @@ Public Class Form_zamayemD1
 
         End Try
         Try
-            Kill(AppDomain.CurrentDomain.BaseDirectory & "temp\" & Fensaro.set_data.IdKarbar & "\" & Fensaro.set_data.IdKarbar & "\*.*")
+            Kill(Buffer & "\temp\" & Fensaro.set_data.IdKarbar & "\*.*")
         Catch ex As Exception
 
         End Try
