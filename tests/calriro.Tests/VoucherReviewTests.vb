@@ -113,4 +113,38 @@ Public Class VoucherReviewTests
             Assert.Equal("1 آورده", shown)
         End Using
     End Sub
+
+    ' The voucher's line search ("جستجو" in the voucher window, "نمایش" in the search) lists the
+    ' voucher's lines; Enter on a found line makes that line the voucher window's current one, as a
+    ' double click does, also when the lines' keys r are not their row numbers.
+    <Fact>
+    Public Sub EnterOnAFoundLineGoesToThatLine()
+        Using w = AccountingWindow.Open()
+            Dim y As Integer = set_data.id_salmali
+            Exec("delete from sanad1 where salmali=@y and code_dy='0'; delete from sanad2 where salmali=@y and code_dy='0'", args:={"@y", y})
+            Exec("insert into sanad1 (salmali,code_s,date_s,sharh,sabt_m,sabt_g,taraz,noe,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@d,N'جستجو',0,0,1,0,'0','0','0','0','0')", args:={"@y", y, "@d", set_data.date_roze})
+            For Each l In {({3, 1, 7000, 0}), ({7, 3, 0, 7000})}
+                Exec("insert into sanad2 (salmali,code_s,r,code_h,code_g,code_k,code_m,code_t,code_t2,sharh_articl,mab_bad,mab_bas,code_a,code_sh,code_b,code_da,code_dy) values (@y,1,@r,@h,@g,1,1,0,0,N'جستجو',@b,@c,'0','0','0','0','0')",
+                     args:={"@y", y, "@r", l(0), "@h", l(1) & "01001", "@g", l(1), "@b", l(2), "@c", l(3)})
+            Next
+            Dim found As String = ""
+            Dim current As String = ""
+            Dim seen = Working(w.Item("سندحسابداریToolStripMenuItem"), "Form_sanad_ha1a",
+                Sub(f)
+                    Ctl(Of Control)(f, "TextBox1").Text = "1"
+                    Working(Item(f, "ToolStripButton3"), "Form_search_sanad",
+                        Sub(s) Working(Item(s, "ToolStripButton1"), "Form_yaft_sanad",
+                            Sub(r)
+                                Dim g = Ctl(Of DataGridView)(r, "DataGridView1")
+                                found = String.Join(",", g.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) x.Cells(0).Value & ""))
+                                Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Val(x.Cells(0).Value & "") = 7)
+                                g.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                                Key(g, Keys.Enter)
+                            End Sub))
+                    current = Ctl(Of DataGridView)(f, "DataGridView1").CurrentRow.Cells(18).Value & ""
+                End Sub)
+            Assert.True(found = "3,7", found & " / " & String.Join(" / ", seen))
+            Assert.True(current = "7", current & " / " & String.Join(" / ", seen))
+        End Using
+    End Sub
 End Class
