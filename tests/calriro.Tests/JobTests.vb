@@ -115,6 +115,33 @@ Public Class JobTests
         Assert.True(CBool(Query("select new_sanad from samat where code_dy='0'").Rows(0)(0)))
     End Sub
 
+    ' "انتخاب امضا" in the settings opens the signer's signature (Frm_Emza); with "اعمال در کلیه
+    ' دهیاری ها" its delete clears the signature of that signer role for the signer's dates, in
+    ' every village, and leaves the other roles' signatures of the same dates.
+    <Fact>
+    Public Sub SignatureDeletedForAllVillagesKeepsOtherSigners()
+        Exec("delete from amzakonadegan where code in (91,92)")
+        For Each s In {({91, "اول", "امضای اول"}), ({92, "دوم", "امضای دوم"})}
+            Exec("insert into amzakonadegan (code,amzakonade,semat,name,date_as,date_ta,amza,code_a,code_sh,code_b,code_da,code_dy) values (@c,@a,N'',N'آزمون','1403/01/01','1403/12/29',@z,'0','0','0','0','0')",
+                 args:={"@c", s(0), "@a", s(1), "@z", s(2)})
+        Next
+        Dim main = MainWindow()
+        Try
+            Dim seen = Working(Item(main, "تعToolStripMenuItem"), "Form_Tanzimat1",
+                               Sub(t)
+                                   CallByName(Ctl(Of Control)(t, "TabControl1"), "SelectedTab", CallType.Let, Member(t, "TabItem2"))
+                                   TypeIn(t, "t1", "91")
+                                   Ctl(Of CheckBox)(t, "CheckBox14").Checked = True
+                                   Working(New Action(Sub() Press(t, "ButtonX3")), "Frm_Emza", Sub(e) Click(Item(e, "ToolStripButton2")))
+                               End Sub)
+            Dim left = String.Join(",", Query("select code, amza from amzakonadegan where code in (91,92) order by code").Rows.Cast(Of DataRow).Select(Function(r) r("code").ToString() & ":" & If(IsDBNull(r("amza")), "cleared", "kept")))
+            Assert.True(left = "91:cleared,92:kept", left & " / " & String.Join(" / ", seen))
+        Finally
+            Exec("delete from amzakonadegan where code in (91,92)")
+            Leave(main)
+        End Try
+    End Sub
+
     ' --- vouchers ---
 
     ' For a village the voucher window opens only when the company database holds the coding
