@@ -107,6 +107,32 @@ Public Class ChartTests
         End Try
     End Sub
 
+    ' A ledger account that payroll uses (here a branch's account, p_shobe) and that is not yet a
+    ' related account is refused by "حساب وابسته" (ButtonX4 on the ledger accounts' tab): the
+    ' message is shown and the accounts' linking window does not open.
+    <Fact>
+    Public Sub LedgerAccountUsedInPayrollIsNotLinked()
+        Dim main = CostCentresOn()
+        Try
+            Account(Year, "صندوق پرداخت", 1, 1, 5)
+            Exec("delete from p_shobe where code_g=1 and code_k=1 and code_m=5 and code_dy='0'")
+            Exec("insert into p_shobe (code_shobe,name_shobe,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values ('1',N'شعبه آزمون',1,1,5,0,0,'0','0','0','0','0')")
+            Dim seen = Working(Item(main, "تعریفسرفصلهایحسابداریToolStripMenuItem"), "Form_tarif_hasab",
+                               Sub(f)
+                                   SetMember(f, "code_g", 1)
+                                   SetMember(f, "code_k", 1)
+                                   CallByName(Ctl(Of Control)(f, "TabControl1"), "SelectedTab", CallType.Let, Member(f, "TabItem3"))
+                                   TypeIn(f, "TextBoxX9", "سطح 1")
+                                   TypeIn(f, "TextBoxX1", "5")
+                                   Press(f, "ButtonX4")
+                               End Sub)
+            Assert.True(seen.Any(Function(m) m.Contains("در سیستم حقوق دستمزد استفاده شده است")) And Not seen.Any(Function(m) m.StartsWith("Form_tarif_hasab_Ertebat_Vabaste")), String.Join(" / ", seen))
+        Finally
+            Exec("delete from p_shobe where code_g=1 and code_k=1 and code_m=5 and code_dy='0'")
+            Leave(main)
+        End Try
+    End Sub
+
     ' The accounting window after cost centres (related accounts) are turned on in its settings.
     Private Function CostCentresOn() As Form_Main_mali_a1
         Dim main = MainWindow()
