@@ -175,13 +175,12 @@ Partial Public Class Form_DarkhastAsAnbar
                         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.LightSkyBlue
                         j = -1
                     End If
-
-                    If e.KeyCode = Keys.Tab Then
-                        DataGridView1.CurrentCell.Selected = False
-                        Me.ActiveControl = BindingNavigator1
-                        SaveToolStripButton.Select()
-                    End If
                 End If
+            End If
+            If e.KeyCode = Keys.Tab Then
+                DataGridView1.CurrentCell.Selected = False
+                Me.ActiveControl = BindingNavigator1
+                SaveToolStripButton.Select()
             End If
             ' Runs after every key release, not only after Enter.
             If DataGridView1.DisplayedRowCount(True) > 0 Then
