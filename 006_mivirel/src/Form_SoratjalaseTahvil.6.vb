@@ -411,10 +411,10 @@ Partial Public Class Form_SoratjalaseTahvil
             End Try
 
 
-            ' TextBox4 still holds the total from the last reload below, so this checks the
-            ' previous grand total, not one that includes this edit. Commas are removed first so
-            ' that thousands separators do not count toward the 12 digits.
-            If Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
+            ' TextBox4 still holds the total from the last reload below, so this starts from the
+            ' previous grand total and swaps this row's previous line amount (12) for its new one.
+            ' Commas are removed first.
+            If Math.Abs(Val(Replace(TextBox4.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(12).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)), 2) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(11).Value)), 2))) > 999999999999 Then
                 Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                 DataGridView1.CurrentCell.Value = 0
