@@ -35,7 +35,7 @@ Partial Public Class Form_Kh_Pardakht1
         End Try
         DataGridView1.DataSource = Nothing
 
-        Dim cmd As New SqlCommand("SELECT r FROM pardakht2 where " & PardakhtKeys & " and noe=@noe order by r", ClsFunction.setcon())
+        Dim cmd As New SqlCommand("SELECT DISTINCT r FROM pardakht2 where " & PardakhtKeys & " and noe=@noe order by r", ClsFunction.setcon())
         AddPardakhtKeys(cmd, t1.Text)
         cmd.Parameters.AddWithValue("@noe", noepay)
         Dim dtr As New DataTable

@@ -164,7 +164,7 @@ Partial Public Class Form_DarkhastKharid1
     Sub db_show1()
         Try
             Dim dt As New DataTable
-            dt = objDbfunctions.FunQry("SELECT r FROM  Darkhastkharid2 (nolock) where  code_g=" & Val(t1.Text) & " and salmali='" & modPublic.codesalmali & "'  order by r", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT DISTINCT r FROM  Darkhastkharid2 (nolock) where  code_g=" & Val(t1.Text) & " and salmali='" & modPublic.codesalmali & "'  order by r", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
                     Dim rst2 As New SqlCommand

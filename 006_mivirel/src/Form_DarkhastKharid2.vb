@@ -94,7 +94,7 @@ Partial Public Class Form_DarkhastKharid2
         dt = New DataTable
         Dim salmaliText As String = Replace(codesalmali, "'", "''")
         Try
-            dt = objDbfunctions.FunQry("SELECT r FROM  Darkhastkharid2 (nolock) where  code_g=" & Val(t1.Text) & " and salmali='" & salmaliText & "'  order by r", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT DISTINCT r FROM  Darkhastkharid2 (nolock) where  code_g=" & Val(t1.Text) & " and salmali='" & salmaliText & "'  order by r", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
                     Dim CmdAdd As New SqlClient.SqlCommand

@@ -8,7 +8,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
 
         Dim dt As New DataTable
         Try
-            dt = objDbfunctions.FunQry("SELECT r FROM  g_anbar2 (nolock) where code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & " and salmali='" & codesalmali & "' and  noe='a' order by r", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT DISTINCT r FROM  g_anbar2 (nolock) where code_a=" & Val(TextBox7.Text) & " and code_g=" & Val(TextBox1.Text) & " and salmali='" & codesalmali & "' and  noe='a' order by r", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Dim i As Integer = 0
 
