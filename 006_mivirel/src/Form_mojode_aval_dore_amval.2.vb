@@ -153,7 +153,7 @@ Partial Public Class Form_mojode_aval_dore_amval
             AdadDar15Ragham = "0" & AdadDar15Ragham
         Next ctr
 
-        For ctr = 1 To Int(adadlen / 3 + 0.99)
+        For ctr = 1 To Math.Min(Int(adadlen / 3 + 0.99), 4)
             ' Ad(1) to Ad(4) take the trillion, billion, million and thousand groups of the
             ' 15-digit string, starting at positions 1, 4, 7 and 10. The units group at 13 to 15
             ' is never read and Case 5 is never reached, so Adad drops the last three digits.
