@@ -101,7 +101,7 @@ Public Class Frm_Restore
 
 
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
-        ' Falls back to the t1 text when no file was picked through the dialog.
+        ' Falls back to the folder of the t1 path when no file was picked through the dialog.
         If patch Is Nothing Then
             patch = Trim(t1.Text).Substring(0, Trim(t1.Text).LastIndexOf("\") + 1)
         End If

@@ -38,7 +38,7 @@ Partial Public Class Form_Gabz_Anbar_riyali1
 
             End If
         Catch ex As Exception
-            ShowMessage(1, ex.Message, "پیغام", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ShowMessage(1, ex.Message, "خطا ", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 

@@ -414,7 +414,7 @@ Partial Public Class Form_SoratjalaseTahvil
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, ex.Message, "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
