@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports DevComponents.DotNetBar
 Public Class Frm_Emza
 
-    Dim h_wide, h_high As Integer
+    Dim h_wide As Integer
     Dim mg As Image
     '***************Twain Object***************
     Dim TW As Twain
@@ -140,7 +140,7 @@ Public Class Frm_Emza
     End Sub
     ''' <summary>
     ''' Fits the image to the panel width and keeps its aspect ratio. A 1000x500 image in a
-    ''' 358-pixel-wide panel becomes 358x179. The result is kept in h_wide/h_high as the zoom
+    ''' 358-pixel-wide panel becomes 358x179. The result is kept in h_wide as the zoom
     ''' baseline, and mg keeps the image for slider value 50.
     ''' </summary>
     Sub set_pic1(ByVal im As Image)
@@ -159,14 +159,12 @@ Public Class Frm_Emza
         Catch ex As Exception
         End Try
         h_wide = crobPictureBox.Width
-        h_high = crobPictureBox.Height
         mg = im
     End Sub
 
     Sub set_pic(ByVal im As Image)
         crobPictureBox.SizeMode = PictureBoxSizeMode.AutoSize
         h_wide = crobPictureBox.Width
-        h_high = crobPictureBox.Height
         mg = im
     End Sub
 

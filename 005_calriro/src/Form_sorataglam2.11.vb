@@ -277,7 +277,7 @@ Partial Public Class Form_sorataglam2
             End If
 
 
-            dtab2 = objdbfunctions.FunQry(" select name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(0).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(0).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(0).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(0).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(0).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
+            dtab2 = objdbfunctions.FunQry(" select name_h from serch_hasab where salmali=" & Trim(id_salmali) & " and code_g='" & SqlText(Trim(DataGridView1.Rows(0).Cells(14).Value.ToString)) & "'and code_k='" & SqlText(Trim(DataGridView1.Rows(0).Cells(15).Value.ToString)) & "'and code_m='" & SqlText(Trim(DataGridView1.Rows(0).Cells(16).Value.ToString)) & "'and code_t='" & SqlText(Trim(DataGridView1.Rows(0).Cells(17).Value.ToString)) & "' and code_t2='" & SqlText(Trim(DataGridView1.Rows(0).Cells(18).Value.ToString)) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtab2.Rows.Count > 0 Then
                 rpt.SetParameterValue("namep", Trim(dtab2.Rows(0)("name_h").ToString))
             Else

@@ -48,11 +48,7 @@ Partial Public Class Form_tarif_hasab_Ertebat_Vabaste
                     bulkCopy.DestinationTableName = "ertabat_zirgroh_vabaste"
                     bulkCopy.BatchSize = 1000
 
-                    Try
-                        bulkCopy.WriteToServer(dt3)
-                    Catch ex As Exception
-                        Throw
-                    End Try
+                    bulkCopy.WriteToServer(dt3)
 
                 Finally
                     If Not bulkCopy Is Nothing Then

@@ -320,11 +320,7 @@ Partial Class Form_yafte_sanad_kol
                 End With
                 ' If the fill fails, the error is passed on to the outer handler, and nothing
                 ' below runs.
-                Try
-                    sda.Fill(ds, "yaft_sanad_kol")
-                Catch ex As Exception
-                    Throw
-                End Try
+                sda.Fill(ds, "yaft_sanad_kol")
                 With sda.SelectCommand
                     ' The totals query must carry the same fragments as the row query so that the
                     ' totals match the listed lines. It has no ORDER BY because it returns one

@@ -143,13 +143,7 @@ Public Class Form_zamayemD1
             Dim com As New SqlClient.SqlCommand
             com.Connection = ClsFunction.setcon()
             com.CommandText = "insert into daryaftzamayem ( salmali, code_s, code_a, code_sh, code_b, code_da, code_dy, name, name_file, id, format, size)values( @salmali, @code_s, @code_a, @code_sh, @code_b, @code_da, @code_dy, @name, @name_file, @id, @format, @size)"
-            com.Parameters.AddWithValue("@salmali", id_salmali)
-            com.Parameters.AddWithValue("@code_s", Val(Form_Kh_Daryaft2.t1.Text))
-            com.Parameters.AddWithValue("@code_a", If(code_a, ""))
-            com.Parameters.AddWithValue("@code_sh", If(code_sh, ""))
-            com.Parameters.AddWithValue("@code_b", If(code_b, ""))
-            com.Parameters.AddWithValue("@code_da", If(code_da, ""))
-            com.Parameters.AddWithValue("@code_dy", If(code_dy, ""))
+            add_keys(com)
             com.Parameters.AddWithValue("@name", bytes)
             com.Parameters.AddWithValue("@name_file", System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName))
             com.Parameters.AddWithValue("@id", max)

@@ -1,7 +1,7 @@
 Option Compare Text
 Public Class Frm_Emza
     Public cod As String = "0", date_as As String = "", date_ta As String = "", amzakonade As String = "", alldeh As Boolean = False
-    Dim h_wide As Integer, h_high As Integer
+    Dim h_wide As Integer
     Dim mg As Image
     Dim TW As Twain
     Dim dt As New DataTable
@@ -117,10 +117,9 @@ Public Class Frm_Emza
         Catch ex As Exception
 
         End Try
-        ' These sizes are the zoom baseline for Slider1, and mg is the image that value 50
+        ' This width is the zoom baseline for Slider1, and mg is the image that value 50
         ' restores.
         h_wide = crobPictureBox.Width
-        h_high = crobPictureBox.Height
         mg = im
     End Sub
 

@@ -225,10 +225,7 @@ Partial Public Class Form_tarif_hasab
                     bulkCopy.BulkCopyTimeout = 600
                     bulkCopy.DestinationTableName = "ertabat_groh_vabaste"
                     bulkCopy.BatchSize = 1000
-                    Try : bulkCopy.WriteToServer(dt_ertebat_groh_vabaste)
-                    Catch ex As Exception
-                        Throw
-                    End Try
+                    bulkCopy.WriteToServer(dt_ertebat_groh_vabaste)
                 End Using
             End If
             Form_tarif_hasab_Ertebat_Vabaste.code_g = code_g

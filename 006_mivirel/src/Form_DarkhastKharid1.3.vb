@@ -151,7 +151,7 @@ Partial Public Class Form_DarkhastKharid1
         ' amount in column 6 for the amount from columns 4 and 5. If that total is longer than 12
         ' digits, the current cell and column 7 are set to 0.
         Dim jamKol As Double = Val(Replace(t10.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(4).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)), 4))
-        If Len(Trim(Format(Math.Round(jamKol), "0"))) > 12 Then
+        If Len(Format(Math.Round(jamKol), "0")) > 12 Then
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, _
             MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0

@@ -214,7 +214,7 @@ Partial Public Class Form_DarkhastKharid2
         ' t10 is refreshed only at the end of this method. The new total is worked out from it by
         ' swapping this row's old amount in column 8 for the amount from columns 6 and 7.
         Dim jamKol As Double = Val(Replace(Me.t10.Text, ",", "")) - Val(Convert.ToString(DataGridView1.CurrentRow.Cells(8).Value)) + Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)), 4) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)), 4))
-        If Len(Trim(Format(Math.Round(jamKol), "0"))) > 12 Then
+        If Len(Format(Math.Round(jamKol), "0")) > 12 Then
             Call ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(9).Value = 0
