@@ -222,7 +222,7 @@ Partial Public Class Form_sanad_ha1Del
         For i2 = 0 To DataGridView1.Rows.Count - 1
             ' A cheque line needs column 12 ticked and a positive amount in column 5, under the
             ' same row filter. Only the first such line is used.
-            If Convert.ToString(DataGridView1.Rows(i2).Cells(5).Value).Trim <> "" AndAlso DataGridView1.Rows(i2).Cells(12).Value = True And CDec(DataGridView1.Rows(i2).Cells(5).Value.ToString) > 0 And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
+            If Convert.ToString(DataGridView1.Rows(i2).Cells(5).Value).Trim <> "" AndAlso CDec(DataGridView1.Rows(i2).Cells(5).Value.ToString) > 0 And DataGridView1.Rows(i2).Cells(12).Value = True And ((i = 1 And DataGridView1.Rows(i2).Cells(18).Value = True) Or i = 0) Then
                 ' A later qualifying cheque line never overwrites these values, because the loop
                 ' exits after the first one.
                 sh_shek = DataGridView1.Rows(i2).Cells(6).Value.ToString.Trim

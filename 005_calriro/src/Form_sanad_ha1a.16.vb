@@ -222,7 +222,7 @@ Partial Public Class Form_sanad_ha1a
             ' The cheque side is the first row flagged in column 13 with a positive credit in
             ' column 6, under the same column-19 selection rule as the debit scan. Its description
             ' overwrites shsaf from the debit row.
-            If Convert.ToString(DataGridView1.Rows(i).Cells(6).Value).Trim <> "" AndAlso DataGridView1.Rows(i).Cells(13).Value = True And CDec(DataGridView1.Rows(i).Cells(6).Value.ToString) > 0 And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
+            If Convert.ToString(DataGridView1.Rows(i).Cells(6).Value).Trim <> "" AndAlso CDec(DataGridView1.Rows(i).Cells(6).Value.ToString) > 0 And DataGridView1.Rows(i).Cells(13).Value = True And ((k1 = 1 And DataGridView1.Rows.Item(i).Cells(19).Value = True) Or k1 = 0) Then
 
                 sh_shek = DataGridView1.Rows(i).Cells(7).Value.ToString.Trim
                 shsaf = DataGridView1.Rows(i).Cells(4).Value.ToString.Trim
