@@ -119,10 +119,8 @@ Public Class ChartTests
             Exec("insert into p_shobe (code_shobe,name_shobe,code_g,code_k,code_m,code_t,code_t2,code_a,code_sh,code_b,code_da,code_dy) values ('1',N'شعبه آزمون',1,1,5,0,0,'0','0','0','0','0')")
             Dim seen = Working(Item(main, "تعریفسرفصلهایحسابداریToolStripMenuItem"), "Form_tarif_hasab",
                                Sub(f)
-                                   SetMember(f, "code_g", 1)
-                                   SetMember(f, "code_k", 1)
-                                   CallByName(Ctl(Of Control)(f, "TabControl1"), "SelectedTab", CallType.Let, Member(f, "TabItem3"))
-                                   TypeIn(f, "TextBoxX9", "سطح 1")
+                                   Choose(Ctl(Of DataGridView)(f, "DataGridView1"), Function(r) Val(r.Cells(0).Value & "") = 1)
+                                   Choose(Ctl(Of DataGridView)(f, "DataGridView2"), Function(r) Val(r.Cells(0).Value & "") = 1)
                                    TypeIn(f, "TextBoxX1", "5")
                                    Press(f, "ButtonX4")
                                End Sub)
