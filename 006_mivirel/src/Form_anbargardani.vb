@@ -215,7 +215,7 @@ Partial Public Class Form_anbargardani
         For I = 1 To (15 - Length)
             StrNumber = "0" & StrNumber
         Next
-        For I = 1 To Int(Length / 3 + 0.99)
+        For I = 1 To Math.Min(4, Int(Length / 3 + 0.99))
             ' Example: 1234567 pads to 000000001234567. The loop runs 3 times and sets D(4)=234
             ' (thousands), D(3)=1 (millions) and D(2)=0. The last group, 567, is not read into D.
             D((4 - I) + 1) = Val(Mid(StrNumber, (3 * (4 - I)) + 1, 3))
