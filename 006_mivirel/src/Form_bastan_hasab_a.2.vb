@@ -21,8 +21,8 @@ Partial Public Class Form_bastan_hasab_a
     Friend WithEvents sum_bad2 As System.Windows.Forms.TextBox
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Dim sumbas As Long
-    Dim sumbad As Long
+    Dim sumbas As Decimal
+    Dim sumbad As Decimal
     Dim dtab As DataTable
     Dim dtab3 As DataTable
     Dim mojode As Decimal
@@ -60,8 +60,8 @@ Partial Public Class Form_bastan_hasab_a
 
             sumbad = 0
             For y = 0 To DataGridView1.Rows.Count - 1
-                ' Val returns Double and the running total is stored back into a Long after every
-                ' row, so each row's fraction is rounded away before the next is added.
+                ' Val returns Double and the running total is kept as a Decimal, so each row's
+                ' fraction is carried into the total.
                 sumbad = sumbad + Val(DataGridView1.Rows(y).Cells(2).Value)
 
             Next y
@@ -102,8 +102,8 @@ Partial Public Class Form_bastan_hasab_a
 
 
             Try
-                Dim t As Long
-                Dim p As Long
+                Dim t As Decimal
+                Dim p As Decimal
                 Dim a As Long
                 t = 0
                 p = 0
