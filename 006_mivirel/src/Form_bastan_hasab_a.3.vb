@@ -43,7 +43,9 @@ Partial Public Class Form_bastan_hasab_a
                 dtab42 = FunQrySalmali("select  sabt_chek_aval_m_v from  falag_form where  (sabt_chek_aval_m_v='0' or sabt_chek_aval_m_v is null) AND salmali=@salmali")
 
 
-                If (Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes) Then
+                If dtab2.Rows.Count > 0 Or dtab5.Rows.Count > 0 Or dtab6.Rows.Count > 0 Or dtab7.Rows.Count > 0 Or dtab8.Rows.Count > 0 Or dtab9.Rows.Count > 0 Or dtab10.Rows.Count > 0 Or dtab11.Rows.Count > 0 Then
+                    Pmsgbox.ShowMessage(1, "اسناد ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                ElseIf (Pmsgbox.ShowMessage(1, "آیا می خواهید فرم فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes) Then
 
                     Dim table As New DataTable()
                     ' noe = 1 marks the temporary-closing voucher, and only one may exist per
@@ -74,7 +76,7 @@ Partial Public Class Form_bastan_hasab_a
                     dtabs.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     dtabs.Parameters.AddWithValue("@code_s", code_s)
                     ' The voucher number is shown before any insert runs. If an insert then fails,
-                    ' the form still treats this closing as posted, because the guard above reads
+                    ' the box is cleared again, because the guard above reads
                     ' this box.
                     TextBox10.Text = code_s
                     If code_s = 1 Then
@@ -88,6 +90,9 @@ Partial Public Class Form_bastan_hasab_a
                     dtabs.Parameters.AddWithValue("@sabt", True)
                     dtabs.Parameters.AddWithValue("@sabt_gati", False)
                     dtabs.Parameters.AddWithValue("@noe", 1)
+                    Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+                    dtabs.Transaction = tr
+                    Try
                     dtabs.ExecuteNonQuery()
 
 
@@ -99,6 +104,7 @@ Partial Public Class Form_bastan_hasab_a
                     For r = 0 To DataGridView1.Rows.Count - 1
                         Dim dtabs1 As New SqlClient.SqlCommand
                         dtabs1.Connection = Form_voroda.con
+                        dtabs1.Transaction = tr
                         dtabs1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                         dtabs1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         dtabs1.Parameters.AddWithValue("@code_s", code_s)
@@ -127,6 +133,7 @@ Partial Public Class Form_bastan_hasab_a
                     If Val(Replace(TextBox1.Text, ",", "")) > 0 Or Val(Replace(TextBox2.Text, ",", "")) > 0 Then
                         Dim dtabs2 As New SqlClient.SqlCommand
                         dtabs2.Connection = Form_voroda.con
+                        dtabs2.Transaction = tr
                         dtabs2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                         dtabs2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         dtabs2.Parameters.AddWithValue("@code_s", code_s)
@@ -146,6 +153,7 @@ Partial Public Class Form_bastan_hasab_a
                     If Val(Replace(TextBox3.Text, ",", "")) > 0 Or Val(Replace(TextBox4.Text, ",", "")) > 0 Then
                         Dim dtabs4 As New SqlClient.SqlCommand
                         dtabs4.Connection = Form_voroda.con
+                        dtabs4.Transaction = tr
                         dtabs4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                         dtabs4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         dtabs4.Parameters.AddWithValue("@code_s", code_s)
@@ -165,6 +173,7 @@ Partial Public Class Form_bastan_hasab_a
                     If Val(Replace(TextBox5.Text, ",", "")) > 0 Or Val(Replace(TextBox6.Text, ",", "")) > 0 Then
                         Dim dtabs5 As New SqlClient.SqlCommand
                         dtabs5.Connection = Form_voroda.con
+                        dtabs5.Transaction = tr
                         dtabs5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                         dtabs5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         dtabs5.Parameters.AddWithValue("@code_s", code_s)
@@ -180,6 +189,12 @@ Partial Public Class Form_bastan_hasab_a
                         dtabs5.ExecuteNonQuery()
 
                     End If
+                        tr.Commit()
+                    Catch ex As Exception
+                        tr.Rollback()
+                        TextBox10.Text = ""
+                        Throw
+                    End Try
                     ' Every voucher of the year is marked final here, including the one just
                     ' inserted with sabt_gati False.
                     FunQrySalmali("update     sanad1 set sabt_gati='true'  where  salmali=@salmali ")
@@ -331,6 +346,9 @@ Partial Public Class Form_bastan_hasab_a
                     ' away.
                     dtabs2.Parameters.AddWithValue("@sabt_gati", True)
                     dtabs2.Parameters.AddWithValue("@noe", 2)
+                    Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+                    dtabs2.Transaction = tr
+                    Try
                     dtabs2.ExecuteNonQuery()
 
                     Dim r As Integer
@@ -338,6 +356,7 @@ Partial Public Class Form_bastan_hasab_a
                     For r = 0 To DataGridView2.Rows.Count - 1
                         Dim dtabs3 As New SqlClient.SqlCommand
                         dtabs3.Connection = Form_voroda.con
+                        dtabs3.Transaction = tr
                         dtabs3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                         dtabs3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         dtabs3.Parameters.AddWithValue("@code_s", code_s)
@@ -354,6 +373,12 @@ Partial Public Class Form_bastan_hasab_a
                     Next
 
                     TextBox11.Text = code_s
+                        tr.Commit()
+                    Catch ex As Exception
+                        tr.Rollback()
+                        TextBox11.Text = ""
+                        Throw
+                    End Try
 
 
                     ' The year-wide final mark runs here only when no temporary-closing voucher
