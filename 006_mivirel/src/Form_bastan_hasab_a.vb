@@ -61,7 +61,7 @@ Partial Public Class Form_bastan_hasab_a
         ' latest sanad1 date for the current salmali.
         If IsDate(ShamsiToMiladi(TextBox12.Text)) = False Then
             dtab4 = objDbfunctions.FunQry("select  max(date) from  sanad1 where    salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
-            If dtab4.Rows.Count > 0 Then
+            If dtab4.Rows.Count > 0 AndAlso Trim(dtab4.Rows(0).Item(0).ToString) <> "" Then
                 TextBox12.Text = Trim(dtab4.Rows(0).Item(0).ToString)
             Else
                 TextBox12.Text = Form_main.data1
@@ -70,7 +70,7 @@ Partial Public Class Form_bastan_hasab_a
         End If
         If IsDate(ShamsiToMiladi(TextBox13.Text)) = False Then
             dtab4 = objDbfunctions.FunQry("select  max(date) from  sanad1 where    salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
-            If dtab4.Rows.Count > 0 Then
+            If dtab4.Rows.Count > 0 AndAlso Trim(dtab4.Rows(0).Item(0).ToString) <> "" Then
                 TextBox13.Text = Trim(dtab4.Rows(0).Item(0).ToString)
             Else
                 TextBox13.Text = Form_main.data1
@@ -126,16 +126,17 @@ Partial Public Class Form_bastan_hasab_a
                 End If
             End If
             If dtab3.Rows.Count > 0 Then
-                ' If hasab_moein has no matching name, Rows(0) throws. The outer Catch then skips
-                ' every remaining row and all totals in this block.
+                ' If hasab_moein has no matching name, the row is added with an empty name.
                 dtab6 = objDbfunctions.FunQry("select name2   from hasab_moein where code1=110 and code2=" & Trim(Val(dtab3.Rows(0).Item(0).ToString)) & " and salmali='" & codesalmali & "' ", ClsFunction.DataType.DataTable)
+                Dim name6 As String = ""
+                If dtab6.Rows.Count > 0 Then name6 = Trim(dtab6.Rows(0).Item(0).ToString)
                 ' Here a negative amount goes to column 3 and a positive one to column 2. An
                 ' amount of exactly zero adds no row.
                 If mb_kar_ka < 0 Then
-                    DataGridView1.Rows.Add("110" & Trim(Val(dtab3.Rows(0).Item(0).ToString)), Trim(dtab6.Rows(0).Item(0).ToString), 0.0, Math.Abs(mb_kar_ka))
+                    DataGridView1.Rows.Add("110" & Trim(Val(dtab3.Rows(0).Item(0).ToString)), name6, 0.0, Math.Abs(mb_kar_ka))
                 End If
                 If mb_kar_ka > 0 Then
-                    DataGridView1.Rows.Add("110" & Trim(Val(dtab3.Rows(0).Item(0).ToString)), Trim(dtab6.Rows(0).Item(0).ToString), Math.Abs(mb_kar_ka), 0.0)
+                    DataGridView1.Rows.Add("110" & Trim(Val(dtab3.Rows(0).Item(0).ToString)), name6, Math.Abs(mb_kar_ka), 0.0)
                 End If
             End If
 
