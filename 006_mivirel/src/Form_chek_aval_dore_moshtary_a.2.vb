@@ -21,7 +21,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
     ''' <summary>
     ''' Shows this fiscal year's cheques already passed on in DataGridView3, with their total amount
     ''' in TextBox7 and their count in TextBox6. Any exception leaves the grid cleared and the text
-    ''' boxes as they were, with no message.
+    ''' boxes as they were, and shows the error message.
     ''' </summary>
     Private Sub data_show2()
 
@@ -68,7 +68,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             TextBox7.Text = Trim(objDbfunctions.FunQry("SELECT sum(mablag) FROM check_avaldore_moshtary_vagozarshode  where salmali='" & codesalmali & "'", ClsFunction.DataType.String).ToString)
             TextBox6.Text = Trim(objDbfunctions.FunQry("SELECT count(r) FROM check_avaldore_moshtary_vagozarshode  where salmali='" & codesalmali & "'", ClsFunction.DataType.String).ToString)
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
@@ -298,7 +298,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 End Class
