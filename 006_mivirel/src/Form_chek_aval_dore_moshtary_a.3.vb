@@ -131,7 +131,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                 dss8 = Nothing
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 #End Region
