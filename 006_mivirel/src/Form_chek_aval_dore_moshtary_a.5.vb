@@ -33,8 +33,8 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
         Next
     End Function
     ''' <summary>
-    ''' Checks only the current row of DataGridView3, and only the returned-cheque table. Any
-    ''' exception leaves the result True.
+    ''' Checks only the current row of DataGridView3, and only the returned-cheque table. An empty
+    ''' current row or cheque cell leaves the result True; any other exception makes it False.
     ''' </summary>
     Private Function chek_nazde_sandog2_m() As Boolean
         Try
@@ -50,12 +50,12 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             If ds.Tables("sanad1").Rows.Count > 0 Then chek_nazde_sandog2_m = False
             ds = Nothing
         Catch ex As Exception
-
+            If Not TypeOf ex Is NullReferenceException Then chek_nazde_sandog2_m = False
         End Try
     End Function
     ''' <summary>
-    ''' Like chek_nazde_sandog1, but for DataGridView3 and the returned table only. A row whose
-    ''' lookup throws is skipped and does not change the result.
+    ''' Like chek_nazde_sandog1, but for DataGridView3 and the returned table only. A row with no
+    ''' cheque code is skipped; a lookup that fails on the database sets the result to False.
     ''' </summary>
     Private Function chek_nazde_sandog2() As Boolean
         chek_nazde_sandog2 = True
@@ -77,7 +77,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
                 If ds.Tables("sanad1").Rows.Count > 0 Then chek_nazde_sandog2 = False
             Catch ex As Exception
-
+                If da.SelectCommand.CommandText <> "" Then chek_nazde_sandog2 = False
             End Try
             ds = Nothing
         Next
