@@ -65,11 +65,11 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                     k = Me.DataGridView1.CurrentCell.ColumnIndex
                     Me.DataGridView1.CurrentCell.Selected = True
                     code_hasab = False
-                Else
-                    If Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
-                        Me.DataGridView1.CurrentRow.Cells(8).Value = Trim(ds3.Tables("hasab_moein").Rows(rad).Item(2).ToString)
+                End If
+            Else
+                If Me.DataGridView1.CurrentCell.ColumnIndex = 7 Then
+                    Me.DataGridView1.CurrentRow.Cells(8).Value = Trim(ds3.Tables("hasab_moein").Rows(rad).Item(2).ToString)
 
-                    End If
                 End If
                 code_hasab = True
             End If
@@ -239,7 +239,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         If e.KeyCode = Keys.F1 Then
