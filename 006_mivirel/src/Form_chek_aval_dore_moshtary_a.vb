@@ -55,8 +55,8 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
     ''' <summary>
     ''' Loads the cash-box cheques for the current fiscal year into DataGridView1 and fills
-    ''' TextBox12 with their total amount and TextBox11 with their count. Any error is swallowed by
-    ''' the outer Try, so a failed load leaves the grid empty or partly bound with no message.
+    ''' TextBox12 with their total amount and TextBox11 with their count. Any error is caught by
+    ''' the outer Try and its message is shown, so a failed load is reported to the user.
     ''' </summary>
     Sub data_show()
         Try
@@ -122,6 +122,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             ' "3".
             TextBox11.Text = Trim(objDbfunctions.FunQry("SELECT count(r) FROM check_avaldore_moshtary_nazdesandog  where salmali='" & Replace(codesalmali & "", "'", "''") & "'", ClsFunction.DataType.String).ToString)
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
