@@ -452,7 +452,7 @@ Public Class Form_chek_aval_dore_sharcat_a
         Try
             ' Keeps amounts non-negative whatever sign is typed.
             If DataGridView1.CurrentCell.ColumnIndex = 1 Then
-                DataGridView1.CurrentCell.Value = Math.Abs(DataGridView1.CurrentCell.Value)
+                DataGridView1.CurrentCell.Value = Math.Abs(Val(DataGridView1.CurrentCell.Value.ToString))
 
             End If
             ' Strips any slashes and puts them back after the fourth and sixth digit, so eight
@@ -490,6 +490,7 @@ Public Class Form_chek_aval_dore_sharcat_a
 
             sabt2()
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
