@@ -66,14 +66,14 @@ Partial Public Class Form_chek_moshtary_a
             s8 = ""
         End If
 
-        If Trim(My.Forms.Form_filter_check_v_ma.TextBox10.Text) <> "" And Trim(My.Forms.Form_filter_check_v_ma.TextBox27.Text) <> "" Then
+        If Trim(My.Forms.Form_filter_check_v_ma.TextBox9.Text) <> "" And Trim(My.Forms.Form_filter_check_v_ma.TextBox25.Text) <> "" Then
             s9 = " and ({chek_vagozarshode_moshtary.code_pay} in " & (Val(My.Forms.Form_filter_check_v_ma.TextBox9.Text)) & " to  " & (Val(My.Forms.Form_filter_check_v_ma.TextBox25.Text)) & ")"
         Else
             s9 = ""
 
         End If
 
-        If Trim(My.Forms.Form_filter_check_v_ma.TextBox16.Text) <> "" And Trim(My.Forms.Form_filter_check_v_ma.TextBox23.Text) <> "" Then
+        If Trim(My.Forms.Form_filter_check_v_ma.TextBox15.Text) <> "" And Trim(My.Forms.Form_filter_check_v_ma.TextBox21.Text) <> "" Then
             s10 = " and ({chek_vagozarshode_moshtary.code_daryaft} in " & (Val(My.Forms.Form_filter_check_v_ma.TextBox15.Text)) & " to  " & (Val(My.Forms.Form_filter_check_v_ma.TextBox21.Text)) & ")"
         Else
             s10 = ""
