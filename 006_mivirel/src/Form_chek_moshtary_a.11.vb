@@ -75,7 +75,7 @@ Partial Public Class Form_chek_moshtary_a
         ' Like the amount filter, this range is skipped when either bound is zero, not just when
         ' it is blank.
         If (Val(Form_filter_check_b_m_a.TextBox9.Text) <> 0 And Val(Form_filter_check_b_m_a.TextBox25.Text) <> 0) Then
-            s9 = "and ({chek_bargashty.code_pay} in " & Val(Form_filter_check_b_m_a.TextBox9.Text) & " to  " & Val(Form_filter_check_b_m_a.TextBox25.Text) & ")"
+            s9 = " and ({chek_bargashty.code_pay} in " & Val(Form_filter_check_b_m_a.TextBox9.Text) & " to  " & Val(Form_filter_check_b_m_a.TextBox25.Text) & ")"
         Else
             s9 = ""
         End If
