@@ -171,6 +171,7 @@ Partial Public Class Form_chek_moshtary_a
         Try
             da.Fill(ds, "factor_kh5")
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Dim i As Integer
         Dim v As Double
@@ -178,10 +179,11 @@ Partial Public Class Form_chek_moshtary_a
 
 
             If ds.Tables("factor_kh5").Rows.Count > 0 Then
-                ' sita is declared outside the loop, so a status code outside 1..5 keeps the
-                ' previous row's label. Before any match it is "".
+                ' sita is reset to "" for each row, so a status code outside 1..5 shows no
+                ' label.
                 Dim sita As String = ""
                 For i = 0 To ds.Tables("factor_kh5").Rows.Count - 1
+                    sita = ""
                     v = Val(ds.Tables("factor_kh5").Rows(i).Item(23).ToString)
                     If v = 1 Then
                         sita = "نزد صندوق"
@@ -303,14 +305,17 @@ Partial Public Class Form_chek_moshtary_a
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "s")
         ' Val on an empty or non-numeric flag gives 0, which is treated as unlocked.
+        Dim gotLock As Boolean = False
         If Val(Trim(ds.Tables("s").Rows(0).Item(0).ToString)) = 0 Then
-            TextBox1.Text = 1
             Dim cmd11 As New System.Data.SqlClient.SqlCommand()
             cmd11.Connection = Form_voroda.con
-            cmd11.CommandText = " update falag_form set chek_moshtary=1 where  salmali=@salmali"
+            cmd11.CommandText = " update falag_form set chek_moshtary=1 where  salmali=@salmali and (chek_moshtary is null or chek_moshtary<>1)"
             cmd11.Parameters.AddWithValue("@salmali", codesalmali)
             cmd11.CommandType = CommandType.Text
-            cmd11.ExecuteNonQuery()
+            gotLock = cmd11.ExecuteNonQuery() > 0
+        End If
+        If gotLock Then
+            TextBox1.Text = 1
 
             ' With the lock held, column 7 check boxes in the first five grids become editable.
             ' DataGridView6 has no check box column here.
