@@ -69,8 +69,8 @@ Partial Public Class Form_chek_moshtary_a
 
                     ''''''''''''''''''پاک کردن چک از نزد بانک و سند وصول چک 
                     For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                        ' Unlike the insert loop, a cell 14 of "0" still qualifies here.
-                        If DataGridView2.Rows(i).Cells(7).Value = "true" And Trim(DataGridView2.Rows(i).Cells(14).Value.ToString) <> "" Then
+                        ' As in the insert loop, a cell 14 of "0" does not qualify here.
+                        If DataGridView2.Rows(i).Cells(7).Value = "true" And Trim(DataGridView2.Rows(i).Cells(14).Value.ToString) <> "" And Trim(DataGridView2.Rows(i).Cells(14).Value.ToString) <> "0" Then
                             Dim cmd As New SqlClient.SqlCommand
                             cmd.Connection = Form_voroda.con
                             cmd.CommandText = " delete from sanad2 where noe_atf='در جريان وصول' and  code_chek=@code_chek and salmali=@salmali"
