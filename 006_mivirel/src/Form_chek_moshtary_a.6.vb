@@ -40,8 +40,8 @@ Partial Public Class Form_chek_moshtary_a
 
                     For i = 0 To DataGridView5.Rows.Count - 1
                         ' And binds tighter than Or. The row must be picked and have cells 10 and
-                        ' 12 both blank or both "0", meaning neither a receiving party nor a bank.
-                        If DataGridView5.Rows(i).Cells(7).Value = "true" And (Trim(DataGridView5.Rows(i).Cells(10).Value.ToString) = "" And Trim(DataGridView5.Rows(i).Cells(12).Value.ToString) = "" Or Trim(DataGridView5.Rows(i).Cells(10).Value.ToString) = "0" And Trim(DataGridView5.Rows(i).Cells(12).Value.ToString) = "0") Then
+                        ' 12 each blank or "0", meaning neither a receiving party nor a bank.
+                        If DataGridView5.Rows(i).Cells(7).Value = "true" And (Trim(DataGridView5.Rows(i).Cells(10).Value.ToString) = "" Or Trim(DataGridView5.Rows(i).Cells(10).Value.ToString) = "0") And (Trim(DataGridView5.Rows(i).Cells(12).Value.ToString) = "" Or Trim(DataGridView5.Rows(i).Cells(12).Value.ToString) = "0") Then
                             Dim cmd As New SqlCommand
                             cmd.Connection = Form_voroda.con
                             cmd.CommandText = "insert into chek_nazde_sandog(salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,daryaft,sanad_daryaft,code_chek,code_daryaft,name_daryaft)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@daryaft,@sanad_daryaft,@code_chek,@code_daryaft,@name_daryaft)"
