@@ -111,9 +111,9 @@ Partial Public Class Form_chek_moshtary_a
     Private Sub print_vosol()
         '*******************
 
-        If Val(Replace(Trim(Form_filter_check_vo_ma.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_check_vo_ma.TextBox33.Text), ",", "")) <> 0 Then
-            ' Unlike print_n_b, the amount range is gated on numeric value. A bound that is zero
-            ' or non-numeric drops the amount filter entirely.
+        If Trim(Form_filter_check_vo_ma.TextBox5.Text) <> "" And Trim(Form_filter_check_vo_ma.TextBox33.Text) <> "" Then
+            ' As in print_n_b, the amount range is added only when both bounds are filled in,
+            ' so a zero lower bound still limits the amounts.
             s1 = " and ({chek_vosoly_moshtary.mablag} in " & Val(Replace(Trim(Form_filter_check_vo_ma.TextBox5.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_check_vo_ma.TextBox33.Text), ",", "")) & ")"
         Else
             s1 = ""
