@@ -44,9 +44,9 @@ Partial Public Class Form_chek_sherkat_a
             s3 = ""
         End If
         If Trim(Form_filter_chek_sh2a.TextBox12.Text) <> "" And Trim(Form_filter_chek_sh2a.TextBox2.Text) <> "" Then
-            ' The bank codes are inserted as typed, not through Val, so the text itself becomes
+            ' The bank codes go through Val, so only the numeric value becomes
             ' the formula literal.
-            s5 = " and ({chek_vosolshode_shercat.code_bank} in " & Trim(Form_filter_chek_sh2a.TextBox12.Text) & " to  " & Trim(Form_filter_chek_sh2a.TextBox2.Text) & ")"
+            s5 = " and ({chek_vosolshode_shercat.code_bank} in " & Val(Form_filter_chek_sh2a.TextBox12.Text) & " to  " & Val(Form_filter_chek_sh2a.TextBox2.Text) & ")"
         Else
             s5 = ""
         End If
@@ -78,7 +78,7 @@ Partial Public Class Form_chek_sherkat_a
 
         If Trim(Form_filter_chek_sh2a.TextBox36.Text) <> "" And Trim(Form_filter_chek_sh2a.TextBox7.Text) <> "" Then
             's10 : sanad vosool
-            s10 = " and ({chek_vosolshode_shercat.sanad_vosol} in " & Trim(Form_filter_chek_sh2a.TextBox36.Text) & " to  " & Trim(Form_filter_chek_sh2a.TextBox7.Text) & ")"
+            s10 = " and ({chek_vosolshode_shercat.sanad_vosol} in " & Val(Form_filter_chek_sh2a.TextBox36.Text) & " to  " & Val(Form_filter_chek_sh2a.TextBox7.Text) & ")"
         Else
             s10 = ""
         End If
@@ -93,8 +93,8 @@ Partial Public Class Form_chek_sherkat_a
     End Sub
 
     ''' <summary>
-    ''' Same rules as print_vosoly, for bounced cheques and the sh3a filter form. Here every bound
-    ''' except code_bank goes through Val.
+    ''' Same rules as print_vosoly, for bounced cheques and the sh3a filter form. Here every numeric
+    ''' bound, code_bank included, goes through Val.
     ''' </summary>
     Private Sub print_b()
         ' Zero or non-numeric text on either end leaves out the amount filter.
@@ -117,8 +117,8 @@ Partial Public Class Form_chek_sherkat_a
             s3 = ""
         End If
         If Trim(Form_filter_chek_sh3a.TextBox12.Text) <> "" And Trim(Form_filter_chek_sh3a.TextBox2.Text) <> "" Then
-            ' Inserted as typed, unlike the Val-converted ranges.
-            s5 = " and ({chek_bargashty_shercat.code_bank} in " & Trim(Form_filter_chek_sh3a.TextBox12.Text) & " to  " & Trim(Form_filter_chek_sh3a.TextBox2.Text) & ")"
+            ' Converted with Val, like the other numeric ranges.
+            s5 = " and ({chek_bargashty_shercat.code_bank} in " & Val(Form_filter_chek_sh3a.TextBox12.Text) & " to  " & Val(Form_filter_chek_sh3a.TextBox2.Text) & ")"
         Else
             s5 = ""
         End If
