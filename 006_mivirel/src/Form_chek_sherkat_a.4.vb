@@ -42,8 +42,8 @@ Partial Public Class Form_chek_sherkat_a
         End If
 
         If Trim$(Form_filter_chek_sh4a.TextBox12.Text) = "" = False And Trim$(Form_filter_chek_sh4a.TextBox2.Text) = "" = False Then
-            ' Bank codes go into the formula as typed, trimmed but not passed through Val.
-            s4 = " and ({chek_kol_sh.code_bank} in " & Trim$(Form_filter_chek_sh4a.TextBox12.Text) & " to " & Trim$(Form_filter_chek_sh4a.TextBox2.Text) & ")"
+            ' Bank codes go into the formula as numbers, passed through Val.
+            s4 = " and ({chek_kol_sh.code_bank} in " & Val(Form_filter_chek_sh4a.TextBox12.Text) & " to " & Val(Form_filter_chek_sh4a.TextBox2.Text) & ")"
         Else
             s4 = ""
         End If
@@ -188,7 +188,7 @@ Partial Public Class Form_chek_sherkat_a
     ''' <summary>
     ''' Focus moves to the selected tab's grid so its KeyUp can take F3 and F6.
     ''' </summary>
-    Private Sub TabItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem5.Click
+    Private Sub TabItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabItem1.Click, TabItem4.Click, TabItem5.Click, TabItem6.Click
         If TabControl1.SelectedTab.Name = "TabItem1" Then
             Me.ActiveControl = DataGridView1
         End If
