@@ -208,8 +208,8 @@ Partial Public Class Form_dafaterhesbdari_a
 
     Private Sub TextBox53_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox53.KeyDown
         If e.KeyCode = Keys.Up Then
-            ' Up goes to TextBox55 from the other branch, whichever radio button is checked.
-            TextBox55.Focus()
+            ' Up goes back to ComboBox32, as it does from TextBox51 in the other branch.
+            ComboBox32.Focus()
         End If
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             TextBox54.Focus()
