@@ -306,7 +306,7 @@ Partial Public Class Form_dafaterhesbdari_a
                         st5 = ""
 
                     Else 'to sharh ba tozihat
-                        st5 = " and sharh   like '" & Replace(Trim(TextBox5.Text), "'", "''") & "'"
+                        st5 = " and sharh   like '%" & Replace(Trim(TextBox5.Text), "'", "''") & "%'"
 
                     End If
                     If sndaz.Checked = True Then
@@ -463,10 +463,13 @@ Partial Public Class Form_dafaterhesbdari_a
                         st5 = ""
 
                     Else 'to sharh ba tozihat
-                        st5 = " and sharh   like '" & Replace(Trim(TextBox5.Text), "'", "''") & "'"
+                        st5 = " and sharh   like '%" & Replace(Trim(TextBox5.Text), "'", "''") & "%'"
 
                     End If
                     If sndaz.Checked = True Then
+                        st6 = " and code_s < '" & Replace(sanadaz.Text, "'", "''") & "' "
+
+                    Else
 
                         st6 = " and date <'" & Replace(TextBox2.Text, "'", "''") & "' "
 
@@ -682,7 +685,7 @@ Partial Public Class Form_dafaterhesbdari_a
 
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
