@@ -200,7 +200,7 @@ Partial Public Class Form_dafaterhesbdari_a
         ' Removes the slashes and reformats the digits. Example: "14020715" becomes "1402/07/15".
         ' Setting Text here raises TextChanged again, but the second pass gives the same text, so
         ' it stops.
-        TextBox2.Text = Format(Val(Replace(TextBox2.Text, "/", "")), "####/##/##")
+        TextBox2.Text = If(Replace(TextBox2.Text, "/", "") = "", "", Format(Val(Replace(TextBox2.Text, "/", "")), "####/##/##"))
         ' Resetting Text puts the caret at the start, so it is moved back to the end to let typing
         ' continue.
         TextBox2.SelectionStart = Len(TextBox2.Text)
@@ -275,7 +275,7 @@ Partial Public Class Form_dafaterhesbdari_a
         If e.KeyCode = Keys.Up Then
             TextBox2.Focus()
         End If
-        If e.KeyCode = Keys.Down Then
+        If e.KeyCode = Keys.Down AndAlso IsDate(ShamsiToMiladi(tarikhta.Text)) Then
             ComboBox1.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -402,7 +402,7 @@ Partial Public Class Form_dafaterhesbdari_a
     End Sub
 
     Private Sub tarikhta_TextChanged(sender As System.Object, e As System.EventArgs) Handles tarikhta.TextChanged
-        tarikhta.Text = Format(Val(Replace(tarikhta.Text, "/", "")), "####/##/##")
+        tarikhta.Text = If(Replace(tarikhta.Text, "/", "") = "", "", Format(Val(Replace(tarikhta.Text, "/", "")), "####/##/##"))
         tarikhta.SelectionStart = Len(tarikhta.Text)
 
     End Sub
