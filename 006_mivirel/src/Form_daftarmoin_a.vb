@@ -171,7 +171,7 @@ Public Class Form_daftarmoin_a
             Me.DataGridView1.Columns(5).DataPropertyName = "mablag_bad"
             Me.DataGridView1.Columns(6).DataPropertyName = "mablag_bas"
             ' This counts distinct voucher numbers, not lines.
-            TextBox10.Text = objDbfunctions.FunQry("select count(distinct(code_s)) from yaft_sanad_kol where salmali ='" & Replace(Trim(Form_main.TextBox5.Text), "'", "''") & "' and  code=" & Val(Form_dafaterhesbdari_a.TextBox28.Text) & " " & s & s5 & st1 & st2 & s6 & st6 & " ", ClsFunction.DataType.Int16).ToString
+            TextBox10.Text = objDbfunctions.FunQry("select count(distinct(code_s)) from yaft_sanad_kol where salmali ='" & Replace(Trim(Form_main.TextBox5.Text), "'", "''") & "' and  code=" & Val(Form_dafaterhesbdari_a.TextBox28.Text) & " " & s & s5 & st1 & st2 & s6 & st6 & st3 & " ", ClsFunction.DataType.Int16).ToString
 
         Else
             ss = objDbfunctions.FunQry("select code_s,date,sharh,Expr1,Expr3,sabt,expr2 , sabt_gati  from daftarrozname  where (salmali ='" & codesalmali & "') and  code=" & Val(Form_dafaterhesbdari_a.TextBox28.Text) & "" & s & st1 & st2 & s7 & " order by code_s,expr2  ", ClsFunction.DataType.DataTable)
@@ -328,7 +328,7 @@ Public Class Form_daftarmoin_a
         Dim my_table As New DataTable
 
         If Trim(Form_dafaterhesbdari_a.ComboBox29.Text) = Trim(Form_dafaterhesbdari_a.ComboBox29.Items.Item(0)) Then
-            my_table = objDbfunctions.FunQry("select code_s,code,date,sharh,sharh_artical,sabt,mablag_bas,mablag_bad,sh_atf,noe_atf ,code, sabt_gati,code_hasab  from   yaft_sanad_kol  where (salmali ='" & codesalmali & "') and code_hasab='" & Replace(Form_dafaterhesbdari_a.TextBox49.Text, "'", "''") & "'" & s & st1 & st2 & st4 & st5 & s5 & st6 & s6 & " order by code_s,r ", ClsFunction.DataType.DataTable)
+            my_table = objDbfunctions.FunQry("select code_s,code,date,sharh,sharh_artical,sabt,mablag_bas,mablag_bad,sh_atf,noe_atf ,code, sabt_gati,code_hasab  from   yaft_sanad_kol  where (salmali ='" & codesalmali & "') and code_hasab='" & Replace(Form_dafaterhesbdari_a.TextBox49.Text, "'", "''") & "'" & s & st1 & st2 & st4 & st5 & s5 & st6 & s6 & " order by" & st3 & ",r ", ClsFunction.DataType.DataTable)
             Me.DataGridView1.AutoGenerateColumns = False
             Me.DataGridView1.DataSource = my_table
             Me.DataGridView1.Columns(0).DataPropertyName = "code_s"
@@ -361,7 +361,7 @@ Public Class Form_daftarmoin_a
 
         Else
 
-            my_table = objDbfunctions.FunQry("select code_s,date,sharh,Expr1,expr2,code_hasab   from rozname_moin  where (salmali ='" & codesalmali & "') AND code_hasab='" & Replace(Form_dafaterhesbdari_a.TextBox49.Text, "'", "''") & "'" & s & st1 & st2 & s7 & " order by code_s,expr2  ", ClsFunction.DataType.DataTable)
+            my_table = objDbfunctions.FunQry("select code_s,date,sharh,Expr1,expr2,code_hasab   from rozname_moin  where (salmali ='" & codesalmali & "') AND code_hasab='" & Replace(Form_dafaterhesbdari_a.TextBox49.Text, "'", "''") & "'" & s & st1 & st2 & s7 & " order by" & st3 & ",expr2  ", ClsFunction.DataType.DataTable)
             Me.DataGridView1.AutoGenerateColumns = False
             Me.DataGridView1.DataSource = my_table
             Me.DataGridView1.Columns(0).DataPropertyName = "code_s"
