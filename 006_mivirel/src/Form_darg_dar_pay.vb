@@ -141,10 +141,13 @@ Public Class Form_darg_dar_pay
                                 ' number that is already free. With codes 5, 6 and 7 and a count
                                 ' of 1, going upward would first turn 5 into 6 while the old 6
                                 ' still exists. The next step would then move both rows to 7.
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 For i As Integer = dset.Tables("anbar").Rows.Count - 1 To 0 Step -1
                                     Dim dput_vagozari As New SqlCommand
 
                                     dput_vagozari.Connection = Form_voroda.con
+                                    dput_vagozari.Transaction = tr
                                     ' The new code is the old code plus the count. For example,
                                     ' old 12 with a count of 3 becomes 15. The same @new/@old pair
                                     ' is reused for every linked table below, so all of them move
@@ -184,6 +187,11 @@ Public Class Form_darg_dar_pay
 
 
                                 Next
+                                    tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                                 ' The grid is refreshed only when rows were actually shifted. When
                                 ' nothing follows the chosen number, there is nothing to move, yet
                                 ' the success message below still appears.
@@ -217,10 +225,13 @@ Public Class Form_darg_dar_pay
                             dput.SelectCommand.CommandType = CommandType.Text
                             dput.Fill(dset, "anbar")
                             If dset.Tables("anbar").Rows.Count > 0 Then
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 For i As Integer = dset.Tables("anbar").Rows.Count - 1 To 0 Step -1
                                     Dim dput_vagozari As New SqlCommand
 
                                     dput_vagozari.Connection = Form_voroda.con
+                                    dput_vagozari.Transaction = tr
                                     dput_vagozari.Parameters.AddWithValue("@new", CStr(Val(Trim(dset.Tables("anbar").Rows(i).Item(0).ToString)) + Val(TextBox3.Text)))
                                     dput_vagozari.Parameters.AddWithValue("@old", Trim(dset.Tables("anbar").Rows(i).Item(0).ToString))
                                     dput_vagozari.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
@@ -254,6 +265,11 @@ Public Class Form_darg_dar_pay
                                     dput_vagozari.CommandType = CommandType.Text
                                     dput_vagozari.ExecuteNonQuery()
                                 Next
+                                    tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                                 Form_moro_daryaft_pardakhta.data_show1()
 
                             End If
