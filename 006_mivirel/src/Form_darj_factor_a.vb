@@ -185,6 +185,8 @@ Public Class Form_darj_factor_a
                             dataad.SelectCommand.CommandType = CommandType.Text
                             dataad.Fill(datast, "anbar")
                             If datast.Tables("anbar").Rows.Count > 0 Then
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 ' The loop runs from the highest number down. Going upward, moving
                                 ' 11 to 14 while 14 still exists would make the later update for
                                 ' 14 match both rows and move them together.
@@ -192,6 +194,7 @@ Public Class Form_darj_factor_a
 
                                     Dim com As New SqlCommand
                                     com.Connection = Form_voroda.con
+                                    com.Transaction = tr
                                     ' The new number is the old number plus the count, sent as
                                     ' text. Example: 12 with a count of 3 gives "15".
                                     com.Parameters.AddWithValue("@new", CStr(Val(Trim(datast.Tables("anbar").Rows(i).Item(0).ToString)) + Val(TextBox3.Text)))
@@ -228,6 +231,11 @@ Public Class Form_darj_factor_a
                                     com.CommandType = CommandType.Text
                                     com.ExecuteNonQuery()
                                 Next
+                                tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                             End If
                             Form_moro_anbarmval.TextBox5.Clear()
                             Form_moro_anbarmval.TextBox5.Text = 1
@@ -409,8 +417,8 @@ Public Class Form_darj_factor_a
 
     Private Sub Form_darj_sanad_khali_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
-        Form_moro_asnad_a.TextBox5.Clear()
-        Form_moro_asnad_a.TextBox5.Text = 1
+        Form_moro_anbarmval.TextBox5.Clear()
+        Form_moro_anbarmval.TextBox5.Text = 1
 
     End Sub
 
