@@ -140,10 +140,13 @@ Public Class Form_darj_sanad_khali_a
                             ' into a number that is already free. Going upward would collide: with
                             ' 11, 12, 13 and a gap of 2, moving 11 to 13 first would leave two
                             ' rows at 13, and the next update for 13 would move both.
+                            Dim tran As SqlTransaction = Form_voroda.con.BeginTransaction()
+                            Try
                             For i As Integer = DataSet1.Tables("anbar").Rows.Count - 1 To 0 Step -1
 
                                 Dim cmmand As New SqlClient.SqlCommand
                                 cmmand.Connection = Form_voroda.con
+                                cmmand.Transaction = tran
                                 ' Parameters are added once and reused by every statement below,
                                 ' because only CommandText changes between executions.
                                 cmmand.Parameters.AddWithValue("@old", Trim(DataSet1.Tables("anbar").Rows(i).Item(0).ToString))
@@ -264,6 +267,11 @@ Public Class Form_darj_sanad_khali_a
                                 cmmand.ExecuteNonQuery()
 
                             Next
+                                tran.Commit()
+                            Catch
+                                tran.Rollback()
+                                Throw
+                            End Try
                             Pmsgbox.ShowMessage(PMSgBox.MsgType.TypeOK, "سند خالی ایجاد شد", "پیغام ", System.Windows.Forms.MessageBoxButtons.OK _
                             , Windows.Forms.MessageBoxIcon.Information, Windows.Forms.MessageBoxDefaultButton.Button1 _
                             , Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
