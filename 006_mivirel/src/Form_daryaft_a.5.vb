@@ -179,16 +179,17 @@ Partial Public Class Form_daryaft_a
             cmd.Parameters.AddWithValue("@falag", True)
             Try
                 ' ExecuteNonQuery needs the shared connection to be open already. Any failure is
-                ' swallowed, so the voucher just stays unsaved.
+                ' reported to the user, and the voucher stays unsaved.
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
 
     ''' <summary>
-    ''' Each key release first runs any matching shortcut. Then, whenever TextBox1 holds a code,
-    ''' insert_a runs, so any keystroke in this box can create the voucher row if it does not exist
+    ''' Each key release first runs any matching shortcut. Then, when Enter is released and TextBox1
+    ''' holds a code, insert_a runs, creating the voucher row if it does not exist
     ''' yet.
     ''' </summary>
     Private Sub TextBox1_KeyUp_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyUp
@@ -207,7 +208,7 @@ Partial Public Class Form_daryaft_a
         If e.KeyCode = Keys.F6 Then
             print()
         End If
-        If Trim(TextBox1.Text) = "" Then
+        If Trim(TextBox1.Text) = "" Or e.KeyCode <> Keys.Enter Then
         Else
             insert_a()
         End If
