@@ -68,7 +68,7 @@ Partial Public Class Form_daryaft_a
                 sqldap.Fill(dst, "pish_farz")
                 Me.TextBox11.Text = "101"
                 ' If pish_farz has no row for 101 in this fiscal year, Rows(0) throws, the Catch
-                ' below swallows it, and every field after this line keeps its old value.
+                ' below reports it, and every field after this line keeps its old value.
                 Me.TextBox8.Text = Trim(dst.Tables("pish_farz").Rows(0).Item(0))
                 dst = Nothing
 
@@ -117,7 +117,7 @@ Partial Public Class Form_daryaft_a
                 Pmsgbox.ShowMessage(1, "فرم شماره " & Me.TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
@@ -210,8 +210,8 @@ Partial Public Class Form_daryaft_a
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         ' Commas are stripped and the text is formatted again, so 1234567 shows as "1,234,567". A
-        ' zero value shows as an empty box, and a fraction is rounded away. This means a "." typed
-        ' into TextBox12 disappears at once.
+        ' zero value shows as an empty box, and a fraction is rounded away. TextBox12 is left as
+        ' typed while it holds a ".".
         Me.TextBox4.Text = Format(Val(Replace(Me.TextBox4.Text, ",", "")), "###,###,###,###,###,###")
         ' Setting Text moves the caret to the start, so it is put back at the end to keep typing.
         Me.TextBox4.SelectionStart = Len(Me.TextBox4.Text)
@@ -223,6 +223,7 @@ Partial Public Class Form_daryaft_a
     End Sub
 
     Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.TextChanged
+        If InStr(Me.TextBox12.Text, ".") > 0 Then Exit Sub
         Me.TextBox12.Text = Format(Val(Replace(Me.TextBox12.Text, ",", "")), "###,###,###,###,###,###")
         Me.TextBox12.SelectionStart = Len(Me.TextBox12.Text)
     End Sub
