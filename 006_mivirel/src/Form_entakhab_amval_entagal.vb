@@ -40,7 +40,7 @@ Public Class Form_entakhab_amval_entagal
                 "  and  noe='b' and sh_amval not in (select sh_amval from forosh_amval where havale_a.code_k_k=code_g_k and havale_a.code_m_k=code_m_k  " & s_salmali & _
                 "  ) and sh_amval  not in (select IdAmval from entagal_amval_showa  where havale_a.code_k_k=code_k_k and havale_a.code_m_k=code_m_k   " & s_salmali & _
                 "  ) " & s1 & s2 & s3 & shartamval & "  union  SELECT  sh_amval, code_k, name_k, code_k_g, code_k_k, mablag_v, '' AS Expr1 " & _
-                " FROM mojode_aval_dore_amval_vahedha_show  where sh_amval>'0' and  date<='" & Replace(Trim(Form_entegal_amval.TextBox2.Text), "'", "''") & "' and    code_m_m='" & Val(Form_entegal_amval.TextBox6.Text) & _
+                " FROM mojode_aval_dore_amval_vahedha_show  where sh_amval>'0'  " & s_salmali & "  and  date<='" & Replace(Trim(Form_entegal_amval.TextBox2.Text), "'", "''") & "' and    code_m_m='" & Val(Form_entegal_amval.TextBox6.Text) & _
                 "' and  sh_amval not in (select sh_amval from forosh_amval where mojode_aval_dore_amval_vahedha_show.code_k_g=code_g_k and mojode_aval_dore_amval_vahedha_show.code_k_k=code_m_k  " & s_salmali & _
                 " ) and  sh_amval not in (select IdAmval from entagal_amval_showa   where mojode_aval_dore_amval_vahedha_show.code_k_g=code_k_k and mojode_aval_dore_amval_vahedha_show.code_k_k=code_m_k  " & s_salmali & "  )  " & _
                 "" & s4 & s5 & s6 & shartamval & " union  SELECT  IdAmval, code_h_k, name_k, code_k_k, code_m_k, mab_v, '' AS Expr1 " & _
