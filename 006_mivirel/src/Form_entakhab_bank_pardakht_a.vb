@@ -48,7 +48,7 @@ Public Class Form_entakhab_bank_pardakht_a
 
         '--------------------------------------------------------------------------------
 
-        If Form_pardakhta.Visible = True Or Form_chek_aval_dore_sharcat_a.Visible = True Or Form_chek_aval_dore_moshtary_a.Visible = True Or Form_chek_moshtary_a.Visible = True And Form_sanad_vosol_cheka.Visible = True And Trim(Form_chek_moshtary_a.TextBox13.Text) = "9" Or Form_Tarife_Daste_Cheke_a.Visible = True Or Form_Morore_Daste_Chek_a.Visible = True Or Form_Dafatere_Bank_a.Visible = True Then
+        If Form_pardakhta.Visible = True Or Form_chek_aval_dore_sharcat_a.Visible = True Or Form_chek_aval_dore_moshtary_a.Visible = True Or Form_chek_moshtary_a.Visible = True And Form_sanad_vosol_cheka.Visible = True And Trim(Form_chek_moshtary_a.TextBox13.Text) = "9" Or Form_Tarife_Daste_Cheke_a.Visible = True Or Form_Morore_Daste_Chek_a.Visible = True Or Form_Dafatere_Bank_a.Visible = True Or Form_chap_chek.Visible = True Then
             ' And binds tighter than Or, so the "9" test only applies to the Form_chek_moshtary_a
             ' plus Form_sanad_vosol_cheka pair; any of the other forms alone gives 103.
             code = 103
