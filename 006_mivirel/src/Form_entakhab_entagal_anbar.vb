@@ -123,8 +123,9 @@ Public Class Form_entakhab_entagal_anbar
     End Sub
 
     Private Sub entakhab()
-        ' On any error the dialog stays open. Lines inserted before the error stay saved, because
-        ' no transaction wraps the loop.
+        ' On any error the dialog stays open and the message is shown. Lines inserted before the
+        ' error in the loop are deleted again.
+        Dim insertCode As Object = Nothing
         Try
 
             Dim dt As New DataTable
@@ -141,6 +142,7 @@ Public Class Form_entakhab_entagal_anbar
                     Dim i As Integer
                     Dim m_v As Double
                     Dim cmd As SqlCommand
+                    insertCode = Val(Me.DataGridView1.CurrentRow.Cells(0).Value.ToString)
                     For i = 0 To dt.Rows.Count - 1
 
                         ' The ledger form is reset before each line so values from the previous
@@ -189,6 +191,8 @@ Public Class Form_entakhab_entagal_anbar
                         cmd.Parameters.AddWithValue("@mablag_k", Math.Round((Math.Round(m_v, 2) * Val(dt.Rows(i)(7).ToString))))
                         cmd.ExecuteNonQuery()
                     Next
+                    ' Every line is in; a later failure must not delete the complete transfer.
+                    insertCode = Nothing
 
                 End If
 
@@ -201,7 +205,16 @@ Public Class Form_entakhab_entagal_anbar
             Me.Close()
 
         Catch ex As Exception
-
+            If insertCode IsNot Nothing Then
+                Try
+                    Dim del As New SqlCommand(" delete from entegal_anbar where code=@code and salmali=@salmali", Form_voroda.con)
+                    del.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+                    del.Parameters.AddWithValue("@code", insertCode)
+                    del.ExecuteNonQuery()
+                Catch
+                End Try
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 
