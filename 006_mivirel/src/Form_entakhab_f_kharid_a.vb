@@ -71,7 +71,7 @@ Public Class Form_entakhab_f_kharid_a
         End With
     End Sub
     Private Sub close1()
-        ' No transaction wraps the delete, inserts and update, and the Catch below shows nothing.
+        ' No transaction wraps the delete, inserts and update, and the Catch below only shows the error.
         ' A failure partway keeps whatever already ran and leaves this picker open.
         Try
 
@@ -187,6 +187,7 @@ Public Class Form_entakhab_f_kharid_a
                 Me.Close()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
