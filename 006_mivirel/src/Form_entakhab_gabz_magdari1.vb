@@ -141,7 +141,8 @@ Public Class Form_entakhab_gabz_magdari1
     Private Sub entakhab()
 
         ' Any failure, including an empty grid with no current row, ends here. The dialog stays
-        ' open with no message, and rows inserted before the failure are kept.
+        ' open and shows the error, and rows inserted before the failure are rolled back.
+        Dim tx As SqlClient.SqlTransaction = Nothing
         Try
             Dim dttb As New DataTable
             ' Already valued receipts are only handed back, not copied again; "both" mode can list
@@ -154,8 +155,10 @@ Public Class Form_entakhab_gabz_magdari1
                 ' header, is the receipt's first line.
                 dttb = objDbfunctions.FunQry(" select date,code_mf,sharh,r,tadad,code_k,code_g_k,code_m_k from  g_anbar_m where code_g=" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & " and   salmali='" & Replace(codesalmali, "'", "''") & "' and code_a='" & Replace(Form_Gabz_Anbar_riyali1.TextBox7.Text, "'", "''") & "' order by r", ClsFunction.DataType.DataTable)
                 If dttb.Rows.Count > 0 Then
+                    tx = Form_voroda.con.BeginTransaction()
                     Dim cmd As New SqlClient.SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tx
                     ' One g_anbar1 header per copied receipt. Discount, flag and sum start at zero
                     ' because the quantity receipt has no amounts.
                     cmd.CommandText = "insert into g_anbar1(salmali,code_g,code_a,date,takhiph,falag,sum_k,code_kf,code_mf,sharh)values(@salmali,@code_g,@code_a,@date,@takhiph,@falag,@sum_k,@code_kf,@code_mf,@sharh)"
@@ -177,6 +180,7 @@ Public Class Form_entakhab_gabz_magdari1
 
                         Dim cmd1 As New SqlClient.SqlCommand
                         cmd1.Connection = Form_voroda.con
+                        cmd1.Transaction = tx
                         cmd1.CommandText = "insert into g_anbar2(salmali,code_g,code_a,r,tadad,mab_v,takhphiph,code_k,code_g_k,code_m_k)values(@salmali,@code_g,@code_a,@r,@tadad,@mab_v,@takhphiph,@code_k,@code_g_k,@code_m_k)"
                         cmd1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmd1.Parameters.AddWithValue("@code_g", Val(DataGridView1.CurrentRow.Cells(0).Value.ToString))
@@ -192,6 +196,8 @@ Public Class Form_entakhab_gabz_magdari1
 
                         cmd1.ExecuteNonQuery()
                     Next i
+                    tx.Commit()
+                    tx = Nothing
 
 
                 End If
@@ -205,7 +211,13 @@ Public Class Form_entakhab_gabz_magdari1
 
             Me.Close()
         Catch ex As Exception
-
+            If tx IsNot Nothing Then
+                Try
+                    tx.Rollback()
+                Catch
+                End Try
+            End If
+            MsgBox(ex.Message)
         End Try
 
     End Sub
