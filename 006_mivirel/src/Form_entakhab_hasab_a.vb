@@ -383,7 +383,7 @@ Public Class Form_entakhab_hasab_a
                     Form_filter_chek_n_b_ma.TextBox63.Text = Val(Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString & Str(DataGridView2.CurrentRow.Cells(2).Value.ToString)))
                 End If
 
-                If Form_filter_chek_n_b_ma.Visible And Trim(Form_filter_chek_n_b_ma.TextBox61.Text) = "1" Then
+                If Form_filter_check_n_s_ma.Visible And Trim(Form_filter_check_n_s_ma.TextBox61.Text) = "1" Then
                     Form_filter_check_n_s_ma.TextBox9.Text = Val(Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString & Str(DataGridView2.CurrentRow.Cells(2).Value.ToString)))
                 End If
                 If Form_filter_check_n_s_ma.Visible And Trim(Form_filter_check_n_s_ma.TextBox61.Text) = "2" Then
