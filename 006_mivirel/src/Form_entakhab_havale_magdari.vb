@@ -135,7 +135,7 @@ Public Class Form_entakhab_havale_magdari
     ''' quantity rows, then returns its number.
     ''' </summary>
     Private Sub entakhab()
-        ' Any error is swallowed. The form then stays open and the caller's field is not set, but
+        ' Any error is shown in a message. The form then stays open and the caller's field is not set, but
         ' rows already inserted remain. This includes an empty grid, where CurrentRow is Nothing.
         Try
             Dim dt, dt1 As New DataTable
@@ -205,7 +205,7 @@ Public Class Form_entakhab_havale_magdari
 
             Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
 
