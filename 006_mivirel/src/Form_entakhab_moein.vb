@@ -81,7 +81,7 @@ Public Class Form_entakhab_moein
     Private Sub DataGridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyDown
 
         If e.KeyCode = Keys.Right Then
-            DataGridView2.CurrentRow.Selected = False
+            If DataGridView2.CurrentRow IsNot Nothing Then DataGridView2.CurrentRow.Selected = False
             Me.ActiveControl = TextBox2
         End If
 
