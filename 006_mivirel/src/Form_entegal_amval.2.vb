@@ -241,11 +241,12 @@ Partial Public Class Form_entegal_amval
         cmd.Parameters.AddWithValue("@sharh", Trim(TextBox11.Text))
 
 
-        ' A failed insert is swallowed. TextBox1 is still filled in below.
+        ' A failed insert is reported and TextBox1 is left as it was.
         Try
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         ' This gives the id used above only while max_Id() moves up by one for each header
