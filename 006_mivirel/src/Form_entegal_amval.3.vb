@@ -69,7 +69,7 @@ Partial Public Class Form_entegal_amval
                                                       " )  union  " + _
                                                       "SELECT CodeMMagsad as code_h_m,name_h_Magdad,CodeKMagsad,CodeMMagsad " + _
                                                       " FROM entagal_amval_showa  where     " + shartsalmalideh + " CodeMMagsad= " + CStr(Val(TextBox6.Text)) + "  and  CodeMMagsad>'0'" + _
-                                                      " and  IdAmval not in (select sh_amval from forosh_amval where    " + shartsalmalideh + " entagal_amval_showa.code_k_k=code_g_k and entagal_amval_showa.code_k_k=code_m_k " + _
+                                                      " and  IdAmval not in (select sh_amval from forosh_amval where    " + shartsalmalideh + " entagal_amval_showa.code_k_k=code_g_k and entagal_amval_showa.code_m_k=code_m_k " + _
                                                       " ) "
             Else
                 adp.SelectCommand.CommandText = "   SELECT code_m_m as  code_h_m,name_m,code_k_m,code_m_m " + _
@@ -154,7 +154,7 @@ Partial Public Class Form_entegal_amval
 
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -210,7 +210,7 @@ Partial Public Class Form_entegal_amval
     End Sub
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         Try
-            If DataGridView1.Rows.Count > 0 And DataGridView1.ReadOnly = False And Not (DataGridView1.CurrentRow.ReadOnly) Then
+            If DataGridView1.Rows.Count > 0 AndAlso DataGridView1.ReadOnly = False AndAlso Not (DataGridView1.CurrentRow.ReadOnly) Then
 
                 If e.KeyCode = Keys.F1 And DataGridView1.CurrentCell.ColumnIndex = 1 Then
                     Form_entakhab_amval_entagal.ShowDialog()
@@ -282,7 +282,7 @@ Partial Public Class Form_entegal_amval
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
