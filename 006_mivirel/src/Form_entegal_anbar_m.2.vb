@@ -85,6 +85,7 @@ Partial Public Class Form_entegal_anbar_m
                                 If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                         Me.ActiveControl = TextBox6
+                                        flag = True
                                     End If
 
                                 Else
@@ -246,6 +247,7 @@ Partial Public Class Form_entegal_anbar_m
         ' max_code() now returns one more than before, e.g. 42 before the insert and 43 after
         ' gives 42.
         TextBox1.Text = (max_code() - 1)
+        db_show()
         DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
         Me.ActiveControl = DataGridView1
         DataGridView1.Focus()
@@ -269,7 +271,7 @@ Partial Public Class Form_entegal_anbar_m
         c.Parameters.AddWithValue("@code_a2", TextBox8.Text)
         c.Parameters.AddWithValue("@r", DataGridView1.Rows.Count + 1)
         c.Parameters.AddWithValue("@falag", True)
-        ' If the insert fails, the exception is dropped, the grid is not reloaded and TextBox22
+        ' If the insert fails, the error is shown, the grid is not reloaded and TextBox22
         ' keeps its value.
         Try
             c.ExecuteNonQuery()
@@ -282,7 +284,7 @@ Partial Public Class Form_entegal_anbar_m
 
             Exit Sub
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End Try
     End Sub
@@ -321,23 +323,30 @@ Partial Public Class Form_entegal_anbar_m
         DataGridView1.Columns(0).DataPropertyName = "r"
 
         If DataGridView1.Rows.Count > 0 Then
-            ' Rows arrive in ascending r order, so each new number h + 1 is never above the old
-            ' value and no row still waiting holds it, so the updates never collide. Example: r
-            ' values 2, 5, 9 become 1, 2, 3. Rows that share one r value are all set by the first
-            ' matching update.
+            ' Rows arrive in ascending r order. Each update sets one row to the negative of its new
+            ' number, so rows already renumbered are never matched again and rows that share one
+            ' r value get separate numbers. Example: r values 2, 5, 9 become 1, 2, 3. The signs
+            ' are turned back in one update after the loop.
             For h As Integer = 0 To DataGridView1.Rows.Count - 1
 
                 Dim c1 As New SqlClient.SqlCommand
                 c1.Connection = Form_voroda.con
                 ' The old r is read from the grid, which stays bound to the data loaded before
                 ' this loop, so each row is matched by its number from before the renumbering.
-                c1.CommandText = " update entegal_anbar_m set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(h).Cells(0).Value.ToString) & ""
+                c1.CommandText = " update top (1) entegal_anbar_m set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(h).Cells(0).Value.ToString) & ""
                 c1.CommandType = CommandType.Text
-                c1.Parameters.AddWithValue("@r", h + 1)
+                c1.Parameters.AddWithValue("@r", -(h + 1))
                 c1.Parameters.AddWithValue("@code", TextBox1.Text)
                 c1.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                 c1.ExecuteNonQuery()
             Next
+            Dim c2 As New SqlClient.SqlCommand
+            c2.Connection = Form_voroda.con
+            c2.CommandText = " update entegal_anbar_m set r=-r  where code=@code and salmali=@salmali and r<0"
+            c2.CommandType = CommandType.Text
+            c2.Parameters.AddWithValue("@code", TextBox1.Text)
+            c2.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+            c2.ExecuteNonQuery()
         End If
 
         ' Reloaded after renumbering so the grid shows the new r values rather than the ones
