@@ -217,8 +217,8 @@ Partial Public Class Form_entegal_anbar_m
     End Sub
 
     ''' <summary>
-    ''' Returns True only when exactly one item matches. Errors are swallowed and leave the result
-    ''' False.
+    ''' Returns True only when exactly one item matches. On an error the line's item is cleared,
+    ''' the error is shown and the result is False.
     ''' </summary>
     Private Function test_code_kala() As Boolean
         Dim s_row As Integer
@@ -280,7 +280,15 @@ Partial Public Class Form_entegal_anbar_m
             End If
             ds_kala = Nothing
         Catch ex As Exception
-
+            If DataGridView1.CurrentRow IsNot Nothing Then
+                DataGridView1.CurrentRow.Cells(2).Value = ""
+                DataGridView1.CurrentRow.Cells(3).Value = ""
+                DataGridView1.CurrentRow.Cells(1).Value = 0
+                DataGridView1.CurrentRow.Cells(5).Value = 0
+                DataGridView1.CurrentRow.Cells(6).Value = 0
+            End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            test_code_kala = False
         End Try
     End Function
 
