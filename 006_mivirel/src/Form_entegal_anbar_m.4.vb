@@ -3,7 +3,7 @@ Partial Public Class Form_entegal_anbar_m
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Any failure in sabt2 or in the query is swallowed, and TextBox5 keeps its previous total.
+    ''' Any failure in sabt2 or in the query is shown to the user, and TextBox5 keeps its previous total.
     ''' </summary>
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         Try
@@ -25,6 +25,7 @@ Partial Public Class Form_entegal_anbar_m
             End If
             ds2 = Nothing
         Catch ex As Exception
+            ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
     End Sub
     Private Sub sabt()
@@ -66,11 +67,15 @@ Partial Public Class Form_entegal_anbar_m
                         cmd.Parameters.AddWithValue("@salmali", codesalmali)
                         cmd.ExecuteNonQuery()
 
-                        ' An exception from sabt1 is discarded here, so sabt=1 stays written and
-                        ' the steps below still run.
+                        ' If sabt1 throws, sabt is set back to 0, the error is shown and the steps
+                        ' below are skipped.
                         Try
                             sabt1()
                         Catch ex As Exception
+                            cmd.Parameters("@sabt").Value = 0
+                            cmd.ExecuteNonQuery()
+                            ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                            Exit Sub
 
                         End Try
 
