@@ -188,18 +188,21 @@ Partial Public Class Form_entegal_anbar_m
                 DataGridView1.DataSource = Nothing
 
             Else
-                ' Rows are shown before the lock is written. A second form reading falag in
-                ' between can open the same document.
-                db_show()
-
+                ' The lock is written only where falag is not already "1", before the rows are
+                ' shown. If another form took it in between, no row changes and this one backs off.
                 Dim cmd As New SqlCommand
                 cmd.Connection = Form_voroda.con
-                cmd.CommandText = " update entegal_anbar_m set falag='1' where code=@code and salmali=@salmali"
+                cmd.CommandText = " update entegal_anbar_m set falag='1' where code=@code and salmali=@salmali and (falag is null or falag<>'1')"
                 cmd.Parameters.AddWithValue("@code", Me.TextBox1.Text)
                 cmd.Parameters.AddWithValue("@salmali", codesalmali)
                 cmd.CommandType = CommandType.Text
-                cmd.ExecuteNonQuery()
+                If cmd.ExecuteNonQuery() = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد " & Me.TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextBox1.Clear()
+                    Exit Sub
+                End If
                 TextBox22.Text = Trim(TextBox1.Text)
+                db_show()
 
                 ' The adapter still carries @code and @salmali from the lock check; only @salmali
                 ' is used here. SUM over no rows gives NULL, which shows as an empty TextBox5.
@@ -253,8 +256,9 @@ Partial Public Class Form_entegal_anbar_m
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         ' When the whole text is selected, or the box is empty, it is cleared before the key
-        ' lands. The TextChanged this raises releases the open document's lock.
-        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) Then
+        ' lands, except for Enter and navigation keys. The TextChanged this raises releases the
+        ' open document's lock.
+        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) And e.KeyCode <> Keys.Enter And Not (e.KeyCode >= Keys.PageUp And e.KeyCode <= Keys.Down) Then
             TextBox1.Clear()
         End If
 
