@@ -196,8 +196,8 @@ Partial Public Class Form_entegal_anbar_r1
         da1.Parameters.AddWithValue("@code_a2", TextBox8.Text)
         da1.Parameters.AddWithValue("@r", DataGridView1.Rows.Count + 1)
         da1.Parameters.AddWithValue("@falag", True)
-        ' Any failure in the insert or the refresh is caught and dropped, leaving the form
-        ' unchanged with no message.
+        ' Any failure in the insert or the refresh is caught and its message is shown to the
+        ' user.
         Try
             da1.ExecuteNonQuery()
             db_show()
@@ -207,6 +207,7 @@ Partial Public Class Form_entegal_anbar_r1
             ' TextBox22 is set only after a successful insert and refresh.
             TextBox22.Text = Trim(TextBox1.Text)
         Catch ex As Exception
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
 
     End Sub
