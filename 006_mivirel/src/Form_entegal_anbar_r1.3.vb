@@ -11,7 +11,7 @@ Partial Public Class Form_entegal_anbar_r1
         End If
         If e.KeyCode = Keys.Up Then
             Me.ActiveControl = Me.TextBox6
-            TextBox1.SelectionStart = Len(TextBox6.Text)
+            TextBox6.SelectionStart = Len(TextBox6.Text)
         End If
 
         ' The empty-name check and the same-warehouse check both clear TextBox8, whose TextChanged
@@ -344,8 +344,8 @@ Partial Public Class Form_entegal_anbar_r1
     ''' </summary>
     Private Function test_code_kala() As Boolean
 
-        ' An exception is swallowed; the result is then whatever was assigned before it, or False
-        ' if nothing was.
+        ' An exception is shown to the user, the row is cleared as for an unknown code and the
+        ' result is False.
         Try
 
             Dim sdaa As New SqlDataAdapter
@@ -427,7 +427,15 @@ Partial Public Class Form_entegal_anbar_r1
 
             dss = Nothing
         Catch ex As Exception
-
+            j = DataGridView1.CurrentCell.RowIndex
+            k = DataGridView1.CurrentCell.ColumnIndex
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            DataGridView1.CurrentRow.Cells(2).Value = ""
+            DataGridView1.CurrentRow.Cells(3).Value = ""
+            DataGridView1.CurrentRow.Cells(1).Value = 0
+            DataGridView1.CurrentRow.Cells(7).Value = 0
+            DataGridView1.CurrentRow.Cells(8).Value = 0
+            test_code_kala = False
         End Try
 
     End Function
