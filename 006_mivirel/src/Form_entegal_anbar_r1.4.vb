@@ -36,7 +36,7 @@ Partial Public Class Form_entegal_anbar_r1
         End If
         ''''check tadad
 
-        If DataGridView1.CurrentCell.ColumnIndex = 4 And Val(DataGridView1.CurrentRow.Cells(4).Value.ToString()) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 4 AndAlso Val(DataGridView1.CurrentRow.Cells(4).Value.ToString()) = 0 Then
             ' j and k keep the row and column of the cell that failed a check.
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
@@ -44,7 +44,7 @@ Partial Public Class Form_entegal_anbar_r1
 
         End If
 
-        If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString()) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(DataGridView1.CurrentRow.Cells(6).Value.ToString()) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
         End If
@@ -90,7 +90,7 @@ Partial Public Class Form_entegal_anbar_r1
             mojode_m = Nothing
 
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 5 And Val(DataGridView1.CurrentRow.Cells(5).Value.ToString()) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 5 AndAlso Val(DataGridView1.CurrentRow.Cells(5).Value.ToString()) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -125,7 +125,7 @@ Partial Public Class Form_entegal_anbar_r1
         ' Price and quantity are each rounded to 2 decimals, multiplied, and the product is
         ' rounded to a whole number with Math.Round's default round-half-to-even. For example,
         ' 1500.5 × 3 = 4501.5, which becomes 4502.
-        DataGridView1.CurrentRow.Cells(6).Value = Math.Round(Math.Round(Val(DataGridView1.CurrentRow.Cells(5).Value.ToString()), 2) * Math.Round(Val(DataGridView1.CurrentRow.Cells(4).Value.ToString()), 2))
+        DataGridView1.CurrentRow.Cells(6).Value = Math.Round(Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)), 2) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(4).Value)), 2))
         ' A total over twelve digits zeroes both the edited cell and the total.
         If Val(DataGridView1.CurrentRow.Cells(6).Value.ToString()) > 999999999999 Then
 
@@ -248,6 +248,7 @@ Partial Public Class Form_entegal_anbar_r1
             End If
             mojode = Nothing
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -295,9 +296,13 @@ Partial Public Class Form_entegal_anbar_r1
                     command_sabt.ExecuteNonQuery()
 
                     Try
-                        ' Failures in sabt1 are swallowed so that cleanup and refresh still run.
+                        ' A failure in sabt1 clears the sabt flag again and is reported.
                         sabt1()
                     Catch ex As Exception
+                        command_sabt.Parameters("@sabt").Value = 0
+                        command_sabt.ExecuteNonQuery()
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                     del_k()
                     db_show()
@@ -363,7 +368,7 @@ Partial Public Class Form_entegal_anbar_r1
     ''' </summary>
     Function Adad(ByVal Number As Double) As String
 
-        Dim Group(4) As Double
+        Dim Group(5) As Double
         Dim C As Boolean
         Dim idx As Byte
         Dim dahe_kasr As Byte
@@ -399,7 +404,7 @@ Partial Public Class Form_entegal_anbar_r1
         dahe_kasr = Int(Len_Number / 3 + 0.99)
 
         For idx = 1 To dahe_kasr
-            Group(4 - idx + 1) = Val(Mid(Temp, 3 * (4 - idx) + 1, 3))
+            Group(5 - idx + 1) = Val(Mid(Temp, 3 * (5 - idx) + 1, 3))
         Next
         C = False : Temp = "" : idx = 0
         Do
@@ -430,7 +435,7 @@ Partial Public Class Form_entegal_anbar_r1
             idx = idx + 1
 
 
-        Loop Until idx = 5
+        Loop Until idx = 6
         Adad = Temp
 
     End Function
