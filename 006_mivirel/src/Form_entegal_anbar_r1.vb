@@ -308,9 +308,9 @@ bb:
 
 
     Private Sub TextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
-        ' When the whole text is selected, a key press starts the number afresh, and the clear
+        ' When the whole text is selected, a digit key starts the number afresh, and the clear
         ' itself releases the current document through TextChanged.
-        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) Then TextBox1.Clear()
+        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) And ((e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9)) Then TextBox1.Clear()
 
 
         If e.KeyCode = Keys.Enter And (Trim(TextBox1.Text) <> "") Then
