@@ -79,32 +79,6 @@ Partial Public Class Form_factor_b_forosh_a
             End If
 
         End If
-        ' Column 9 is the rounded product of columns 8 and 7, each first rounded to 2 decimals.
-        ' For example, 12.345 and 3.456 become 12.35 × 3.46 = 42.731, stored as 43. Math.Round
-        ' with no digits rounds .5 to the even neighbour.
-        DataGridView1.CurrentRow.Cells(9).Value = Math.Round(Math.Round(Val(DataGridView1.CurrentRow.Cells(8).Value.ToString), 2) * Math.Round(Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2))
-        sabt2()
-        ' SUM without GROUP BY always returns one row, and it holds NULL when the invoice has no
-        ' lines. Val turns the empty text into 0, so the totals show 0.
-        adapter.SelectCommand.CommandText = "SELECT sum(tadad),sum(mablag_k) FROM  factor_b_forosh2 where code_f_b_f='" & Val(TextBox1.Text) & "' and salmali=@salmali"
-        adapter.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
-
-        adapter.SelectCommand.CommandType = CommandType.Text
-        adapter.Fill(ds, "factor_kh92")
-        If ds.Tables("factor_kh92").Rows.Count > 0 Then
-            TextBox5.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(0).ToString)
-            TextBox4.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(1).ToString)
-        End If
-        TextBox4.Text = Format(Val(Replace(TextBox4.Text, ",", "")), "###,###,###,###,###,###")
-        TextBox4.SelectionStart = Len(TextBox4.Text)
-        ' TextBox12 is a percentage of the total. For example, 1,250,000 at 10 gives 125000, and
-        ' TextBox11 becomes 1125000. The commas in TextBox4 are stripped first because Val stops
-        ' at the first comma.
-        TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
-        ds = Nothing
-        TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
-        TextBox11.Text = Val(Replace(TextBox4.Text, ",", "")) - Val(Replace(TextBox10.Text, ",", ""))
-        sabt1()
         Try
             ' Limits the entry to eleven integer digits with two decimals. A larger value clears
             ' the cell and line total, and focus is sent back to this cell.
@@ -135,6 +109,32 @@ Partial Public Class Form_factor_b_forosh_a
         Catch ex As Exception
 
         End Try
+        ' Column 9 is the rounded product of columns 8 and 7, each first rounded to 2 decimals.
+        ' For example, 12.345 and 3.456 become 12.35 × 3.46 = 42.731, stored as 43. Math.Round
+        ' with no digits rounds .5 to the even neighbour.
+        DataGridView1.CurrentRow.Cells(9).Value = Math.Round(Math.Round(Val(DataGridView1.CurrentRow.Cells(8).Value.ToString), 2) * Math.Round(Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2))
+        sabt2()
+        ' SUM without GROUP BY always returns one row, and it holds NULL when the invoice has no
+        ' lines. Val turns the empty text into 0, so the totals show 0.
+        adapter.SelectCommand.CommandText = "SELECT sum(tadad),sum(mablag_k) FROM  factor_b_forosh2 where code_f_b_f='" & Val(TextBox1.Text) & "' and salmali=@salmali"
+        adapter.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+
+        adapter.SelectCommand.CommandType = CommandType.Text
+        adapter.Fill(ds, "factor_kh92")
+        If ds.Tables("factor_kh92").Rows.Count > 0 Then
+            TextBox5.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(0).ToString)
+            TextBox4.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(1).ToString)
+        End If
+        TextBox4.Text = Format(Val(Replace(TextBox4.Text, ",", "")), "###,###,###,###,###,###")
+        TextBox4.SelectionStart = Len(TextBox4.Text)
+        ' TextBox12 is a percentage of the total. For example, 1,250,000 at 10 gives 125000, and
+        ' TextBox11 becomes 1125000. The commas in TextBox4 are stripped first because Val stops
+        ' at the first comma.
+        TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
+        ds = Nothing
+        TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
+        TextBox11.Text = Val(Replace(TextBox4.Text, ",", "")) - Val(Replace(TextBox10.Text, ",", ""))
+        sabt1()
 
 
         ' Checks the invoice total after it is recomputed. If it has more than 12 digits, the
@@ -143,6 +143,15 @@ Partial Public Class Form_factor_b_forosh_a
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(8).Value = 0
+            DataGridView1.CurrentRow.Cells(9).Value = 0
+            sabt2()
+            Dim ds2 As New DataSet
+            adapter.Fill(ds2, "factor_kh92")
+            TextBox5.Text = Val(ds2.Tables("factor_kh92").Rows(0).Item(0).ToString)
+            TextBox4.Text = Format(Val(ds2.Tables("factor_kh92").Rows(0).Item(1).ToString), "###,###,###,###,###,###")
+            TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
+            TextBox11.Text = Val(Replace(TextBox4.Text, ",", "")) - Val(Replace(TextBox10.Text, ",", ""))
+            sabt1()
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
         End If
@@ -165,9 +174,9 @@ Partial Public Class Form_factor_b_forosh_a
                 Dim ds As New DataSet
                 adapter.SelectCommand = New SqlCommand()
                 adapter.SelectCommand.Connection = Form_voroda.con
-                ' r for the new line is SUM(r)+1. On an invoice with no lines SUM is NULL, Val
+                ' r for the new line is MAX(r)+1. On an invoice with no lines MAX is NULL, Val
                 ' gives 0, and the first line gets r = 1.
-                adapter.SelectCommand.CommandText = "SELECT sum(r) FROM  factor_b_forosh2 where code_f_b_f=" & Val(TextBox1.Text) & " and salmali=" & Val(Form_main.TextBox5.Text)
+                adapter.SelectCommand.CommandText = "SELECT max(r) FROM  factor_b_forosh2 where code_f_b_f=" & Val(TextBox1.Text) & " and salmali=" & Val(Form_main.TextBox5.Text)
 
                 adapter.SelectCommand.CommandType = CommandType.Text
                 adapter.Fill(ds, "factor_kh929")
