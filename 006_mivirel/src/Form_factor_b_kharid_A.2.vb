@@ -130,7 +130,7 @@ Partial Public Class Form_factor_b_kharid_A
     End Sub
     ''' <summary>
     ''' Same insert as insert_a, but it also sets falag. It never generates a number, so TextBox1
-    ''' must already be filled. A failed insert is ignored.
+    ''' must already be filled. A failed insert is reported to the user.
     ''' </summary>
     Private Sub insert_aval()
         Dim da1 As New SqlDataAdapter
@@ -167,6 +167,7 @@ Partial Public Class Form_factor_b_kharid_A
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
