@@ -141,6 +141,30 @@ Partial Public Class Form_factor_b_kharid_A
                 End If
             End If
         End If
+        Try
+            ' The unit price may have at most eleven integer digits. A larger value resets the
+            ' price and the row amount to 0.
+            If DataGridView1.CurrentCell.ColumnIndex = 8 And Val(DataGridView1.CurrentCell.Value.ToString) > 99999999999.99 Then
+                Pmsgbox.ShowMessage(1, " مبلغ وارده بیشتر از یازده رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                DataGridView1.CurrentCell.Value = 0
+                DataGridView1.CurrentRow.Cells(9).Value = 0
+                j = DataGridView1.CurrentCell.RowIndex
+                k = DataGridView1.CurrentCell.ColumnIndex
+            End If
+        Catch ex As Exception
+        End Try
+        Try
+            ' The quantity may have at most seven integer digits.
+            If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentCell.Value.ToString) > 9999999.99 Then
+                Pmsgbox.ShowMessage(1, " تعداد وارده بیشتر از هفت رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                DataGridView1.CurrentCell.Value = 0
+                DataGridView1.CurrentRow.Cells(9).Value = 0
+                j = DataGridView1.CurrentCell.RowIndex
+                k = DataGridView1.CurrentCell.ColumnIndex
+            End If
+        Catch ex As Exception
+
+        End Try
         ' Amount is the unit price and the quantity, each rounded to two places, multiplied and
         ' then rounded to a whole number with Math.Round's default round-half-to-even. For
         ' example, 1000.25 × 2 = 2000.5 rounds to 2000, not 2001.
@@ -168,36 +192,30 @@ Partial Public Class Form_factor_b_kharid_A
         If DataGridView1.CurrentCell.ColumnIndex = 1 Then
             cheke_factor()
         End If
-        Try
-            ' The unit price may have at most eleven integer digits. A larger value resets the
-            ' price and the row amount to 0.
-            If DataGridView1.CurrentCell.ColumnIndex = 8 And Val(DataGridView1.CurrentCell.Value.ToString) > 99999999999.99 Then
-                Pmsgbox.ShowMessage(1, " مبلغ وارده بیشتر از یازده رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                DataGridView1.CurrentCell.Value = 0
-                DataGridView1.CurrentRow.Cells(9).Value = 0
-                j = DataGridView1.CurrentCell.RowIndex
-                k = DataGridView1.CurrentCell.ColumnIndex
-            End If
-        Catch ex As Exception
-        End Try
-        Try
-            ' The quantity may have at most seven integer digits.
-            If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentCell.Value.ToString) > 9999999.99 Then
-                Pmsgbox.ShowMessage(1, " تعداد وارده بیشتر از هفت رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                DataGridView1.CurrentCell.Value = 0
-                DataGridView1.CurrentRow.Cells(9).Value = 0
-                j = DataGridView1.CurrentCell.RowIndex
-                k = DataGridView1.CurrentCell.ColumnIndex
-            End If
-        Catch ex As Exception
-
-        End Try
         ' Commas are removed before counting, but a decimal point still counts toward the 12
         ' characters. For example, "123456789.50" is exactly 12.
         If Len(Trim(Replace(TextBox4.Text, ",", ""))) > 12 Then
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(8).Value = 0
+            DataGridView1.CurrentRow.Cells(9).Value = 0
+            sabt2()
+            da = New SqlClient.SqlDataAdapter
+            ds = New DataSet
+            da.SelectCommand = New SqlClient.SqlCommand
+            da.SelectCommand.Connection = Form_voroda.con
+            da.SelectCommand.CommandText = "SELECT sum(tadad),sum(mablag_k) FROM  factor_b_kharid2 where code_f_b=@code_f_b and salmali=@salmali"
+            da.SelectCommand.Parameters.AddWithValue("@code_f_b", TextBox1.Text)
+            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
+            da.SelectCommand.CommandType = CommandType.Text
+            da.Fill(ds, "factor_kh92")
+            If ds.Tables("factor_kh92").Rows.Count > 0 Then
+                TextBox5.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(0).ToString)
+                TextBox4.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(1).ToString)
+            End If
+            ds = Nothing
+            TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
+            sabt1()
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
         End If
@@ -394,13 +412,14 @@ Partial Public Class Form_factor_b_kharid_A
         Try
             Dim cmd = New SqlClient.SqlCommand
             cmd.Connection = Form_voroda.con
-            ' Any error from this delete is ignored.
-            cmd.CommandText = " delete from factor_b_kharid2 where code_f_b=@code_f_b and salmali=@salmali and (code_f<>'' or code_f is not null) "
+            ' Any error from this delete is passed on to the caller.
+            cmd.CommandText = " delete from factor_b_kharid2 where code_f_b=@code_f_b and salmali=@salmali and (code_f<>'' and code_f is not null) "
             cmd.Parameters.AddWithValue("@code_f_b", TextBox1.Text)
             cmd.Parameters.AddWithValue("@salmali", codesalmali & "")
             cmd.CommandType = CommandType.Text
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
