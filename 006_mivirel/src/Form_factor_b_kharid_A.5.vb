@@ -196,8 +196,8 @@ Partial Public Class Form_factor_b_kharid_A
         If Trim(TextBox1.Text) = Trim(TextBox22.Text) Then
 
             Try
-                ' Set to True before any query, and the Catch below is empty. Any exception later
-                ' in this block therefore leaves the result True.
+                ' Set to True before any query. The Catch below sets it back to False, so any
+                ' exception later in this block fails the check.
                 chek_factor2 = True
 
                 Dim da As SqlClient.SqlDataAdapter
@@ -215,7 +215,7 @@ Partial Public Class Form_factor_b_kharid_A
                 ' match the code_k/code_m account; checked, they must have nagde='true'.
                 If Not CheckBox1.Checked Then
                     ' Rows(0) assumes the name in ComboBox1 matches a row in sal_mali. If no row
-                    ' matches, the exception ends the check with True.
+                    ' matches, the exception ends the check with False.
                     da.SelectCommand.CommandText = "  SELECT code_f   FROM factor_b_kharid2    where code_f_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "' and   code_f > '0'   and code_f not in (   SELECT code_f  " & "FROM factor_kharid1  where ( salmali='" & ds.Tables("sal_mali").Rows(0).Item(0) & "' ) and code_k=" & Val(TextBox6.Text) & " and code_m=" & Val(TextBox7.Text) & "  and sh_sanad > 0  and date<=@date   )"
                 Else
                     da.SelectCommand.CommandText = "  SELECT code_f  FROM factor_b_kharid2  where code_f_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "' and  code_f > '0' and code_f not in( SELECT code_f  " & "FROM factor_kharid1  where ( salmali='" & ds.Tables("sal_mali").Rows(0).Item(0) & "' ) and nagde='true' and sh_sanad > 0 and  date<=@date)  "
@@ -233,8 +233,9 @@ Partial Public Class Form_factor_b_kharid_A
                     Dim cmd_del As SqlClient.SqlCommand
                     cmd_del = New SqlClient.SqlCommand
                     cmd_del.Connection = Form_voroda.con
-                    cmd_del.CommandText = " delete from  factor_b_kharid2  where code_f_b=" & Val(TextBox1.Text) & " and( code_f <> '' or code_f is not null)  and salmali='" & codesalmali & "'  "
+                    cmd_del.CommandText = " delete from  factor_b_kharid2  where code_f_b=" & Val(TextBox1.Text) & " and( code_f <> '' or code_f is not null) and code_f in (" & da.SelectCommand.CommandText & ")  and salmali='" & codesalmali & "'  "
                     cmd_del.CommandType = CommandType.Text
+                    cmd_del.Parameters.AddWithValue("@date", Trim(TextBox2.Text))
                     cmd_del.ExecuteNonQuery()
 
                     db_show()
@@ -246,7 +247,8 @@ Partial Public Class Form_factor_b_kharid_A
                 End If
 
             Catch ex As Exception
-
+                chek_factor2 = False
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
