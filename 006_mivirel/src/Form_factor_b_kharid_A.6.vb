@@ -103,6 +103,7 @@ Partial Public Class Form_factor_b_kharid_A
         ' This rounds NumLen/3 up to the number of 3-digit groups, e.g. 7 digits gives
         ' Int(2.33+0.99)=3.
         GroupCount = Int(NumLen / 3 + 0.99)
+        If GroupCount > 4 Then GroupCount = 4
         For i = 1 To GroupCount
             ' Only the thousand, million, billion and trillion groups are read. The last three
             ' digits of the 15-character string are never stored, and Case 5 is never reached.
