@@ -161,6 +161,7 @@ Partial Public Class Form_factor_b_kharid_A
             End If
             dataset = Nothing
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Function chek_f() As Boolean
