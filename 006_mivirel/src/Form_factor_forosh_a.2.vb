@@ -351,11 +351,11 @@ Partial Public Class Form_factor_forosh_a
                 ' neither, only the system date check remains.
                 If Not IsDBNull(dataSet.Tables("max").Rows(0).Item(0)) Then
                     If Not IsDBNull(dataSet.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(dataSet.Tables("max").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(dataSet.Tables("min").Rows(0).Item(0)) Then
+                        If CDate(ShamsiToMiladi(TextBox2.Text)) >= CDate(ShamsiToMiladi(dataSet.Tables("max").Rows(0).Item(0))) Then
+                            If CDate(ShamsiToMiladi(TextBox2.Text)) <= CDate(ShamsiToMiladi(dataSet.Tables("min").Rows(0).Item(0))) Then
                                 ' A date after the system date Form_main.data1 needs confirmation,
                                 ' and answering No leaves the result False.
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                                If CDate(ShamsiToMiladi(TextBox2.Text)) > CDate(ShamsiToMiladi(RTrim(Form_main.data1))) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                         date1 = True
                                     End If
@@ -374,7 +374,7 @@ Partial Public Class Form_factor_forosh_a
                         End If
                     Else
                         If TextBox2.Text >= dataSet.Tables("max").Rows(0).Item(0) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                            If CDate(ShamsiToMiladi(TextBox2.Text)) > CDate(ShamsiToMiladi(RTrim(Form_main.data1))) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                     date1 = True
                                 End If
@@ -389,8 +389,8 @@ Partial Public Class Form_factor_forosh_a
 
                 Else
                     If Not IsDBNull(dataSet.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(dataSet.Tables("min").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If CDate(ShamsiToMiladi(TextBox2.Text)) <= CDate(ShamsiToMiladi(dataSet.Tables("min").Rows(0).Item(0))) Then
+                            If CDate(ShamsiToMiladi(TextBox2.Text)) > CDate(ShamsiToMiladi(RTrim(Form_main.data1))) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                     date1 = True
                                 End If
@@ -402,7 +402,7 @@ Partial Public Class Form_factor_forosh_a
                             date1 = True
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If CDate(ShamsiToMiladi(TextBox2.Text)) > CDate(ShamsiToMiladi(RTrim(Form_main.data1))) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
                                 date1 = True
                             End If
