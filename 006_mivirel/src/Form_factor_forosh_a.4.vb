@@ -63,11 +63,11 @@ Partial Public Class Form_factor_forosh_a
             command1.Parameters.AddWithValue("@darsad_b", TextBox23.Text)
             command1.Parameters.AddWithValue("@tachphiph_b", Val(Replace(TextBox24.Text, ",", "")))
             command1.Parameters.AddWithValue("@falag", True)
-            ' Any exception from the insert is caught and dropped. The caller cannot tell whether
-            ' a header row was written.
+            ' A failed insert is shown to the user, so a missing header row is not hidden.
             Try
                 command1.ExecuteNonQuery()
             Catch ex
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -108,8 +108,8 @@ Partial Public Class Form_factor_forosh_a
 
     ''' <summary>
     ''' Order matters here: normalise the sign, run the lookups, warn on zero, check stock, then
-    ''' compute the line total. After that the invoice totals and discount are refreshed, the line
-    ''' and header are saved, and the range checks run last.
+    ''' compute the line total. After that the line is saved, the invoice totals and discount are
+    ''' refreshed, the header is saved, and the range checks run last.
     ''' </summary>
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
@@ -201,8 +201,10 @@ Partial Public Class Form_factor_forosh_a
         cmd2.SelectCommand.CommandType = CommandType.Text
         cmd2.Fill(ds2, "sabt_asnad")
 
-        ' These sums are read from factor_forosh2 before sabt2 writes the edited row below. Moving
-        ' sabt2 above this query changes which values the totals include.
+        sabt2()
+
+        ' These sums are read from factor_forosh2 after sabt2 writes the edited row, so the totals
+        ' include it.
         cmd2.SelectCommand.CommandText = "SELECT sum(tadad),sum(mablag_k) FROM  factor_forosh2 where code_f_f=@code_f_f and salmali=@salmali"
         cmd2.SelectCommand.Parameters.AddWithValue("@code_f_f", TextBox1.Text)
         cmd2.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
@@ -225,8 +227,6 @@ Partial Public Class Form_factor_forosh_a
         ' commas added above must be removed first, or Val reads only the leading group.
         TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
         ds2 = Nothing
-
-        sabt2()
 
         sabt1()
 
@@ -295,9 +295,9 @@ Partial Public Class Form_factor_forosh_a
             ' Specifying a command string
             cmd3.SelectCommand.Connection = Form_voroda.con
 
-            ' The next row number is the SUM of existing r values plus one, not the maximum. With
-            ' rows r = 1 and 2, the new row gets 4.
-            cmd3.SelectCommand.CommandText = "SELECT sum(r) FROM  factor_forosh2 where code_f_f=" & Val(TextBox1.Text) & " and salmali=" & Val(Form_main.TextBox5.Text)
+            ' The next row number is the largest existing r value plus one. With rows r = 1 and 2,
+            ' the new row gets 3.
+            cmd3.SelectCommand.CommandText = "SELECT max(r) FROM  factor_forosh2 where code_f_f=" & Val(TextBox1.Text) & " and salmali=" & Val(Form_main.TextBox5.Text)
             cmd3.SelectCommand.CommandType = CommandType.Text
             ' Executing the command, and filling
             cmd3.Fill(ds3, "factor_kh929")
