@@ -182,11 +182,11 @@ Partial Public Class Form_factor_forosh_a
     ''' <summary>
     ''' Returns 2 if factor_b_forosh2 has a row for this invoice number and fiscal year, and 1 if it
     ''' has none. The query does not use rowIndex, so every pass gives the same answer. An empty
-    ''' grid skips the loop and returns 0, which del handles like 2.
+    ''' grid still runs the query once.
     ''' </summary>
     Private Function shariyed() As Integer
         Dim val As Integer = 0
-        For rowIndex As Integer = 0 To Me.DataGridView1.Rows.Count - 1
+        For rowIndex As Integer = 0 To Math.Max(0, Me.DataGridView1.Rows.Count - 1)
 
             Dim da3 As New SqlDataAdapter
             Dim ds3 As New DataSet
@@ -324,6 +324,7 @@ Partial Public Class Form_factor_forosh_a
             sabt2()
             ds5 = Nothing
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Try
             Dim da5 As New SqlDataAdapter
