@@ -149,7 +149,7 @@ Partial Public Class Form_factor_forosh_a
         For J = 1 To 15 - Length
             TmpStr = "0" & TmpStr
         Next
-        For J = 1 To Int(Length / 3 + 0.99)
+        For J = 1 To Math.Min(4, Int(Length / 3 + 0.99))
             AdadT(5 - J) = Val(Mid(TmpStr, 3 * (4 - J) + 1, 3))
         Next
         CheckZ = False
