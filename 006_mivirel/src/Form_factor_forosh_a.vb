@@ -401,6 +401,9 @@ Partial Public Class Form_factor_forosh_a
             TextBox17.Clear()
             TextBox18.Clear()
             TextBox20.Clear()
+            TextBox21.Clear()
+            TextBox23.Clear()
+            TextBox24.Clear()
 
             CheckBox1.Checked = False
             DataGridView1.DataSource = Nothing
