@@ -190,19 +190,30 @@ Partial Public Class Form_factor_kharid_a
             DataGridView1.DataSource = dv_kh
             Me.DataGridView1.Columns(0).DataPropertyName = "r"
             If DataGridView1.Rows.Count > 0 Then
-                Dim t As Integer
                 ' Renumbers r to 1..n in the current sort order, e.g. stored values 2, 5, 9 become
-                ' 1, 2, 3. Each row is matched by its old r as read from the grid.
+                ' 1, 2, 3. Every line first gets -1 - r (a missing r counts as 0), so no new number
+                ' meets an old one; each grid row then renumbers one line still holding its old
+                ' value, so equal, zero or missing values still end up distinct.
+                ' Fill opens a closed connection itself, but ExecuteNonQuery needs
+                ' Form_voroda.con to be open already.
+                Dim cmd4 As New SqlClient.SqlCommand
+                cmd4.Connection = Form_voroda.con
+                cmd4.CommandText = " update factor_kharid2 set r=-1-isnull(r,0) where code_f=@code_f and salmali=@salmali"
+                cmd4.CommandType = CommandType.Text
+                cmd4.Parameters.AddWithValue("@code_f", TextBox1.Text)
+                cmd4.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+                cmd4.ExecuteNonQuery()
+                Dim t As Integer
                 For t = 0 To DataGridView1.Rows.Count - 1
-                    ' Fill opens a closed connection itself, but ExecuteNonQuery needs
-                    ' Form_voroda.con to be open already.
-                    Dim cmd4 As New SqlClient.SqlCommand
-                    cmd4.Connection = Form_voroda.con
-                    cmd4.CommandText = " update factor_kharid2 set r=@r  where code_f=@code_f and salmali='" & codesalmali & "' and r=" & Val(DataGridView1.Rows(t).Cells(0).Value.ToString())
-                    cmd4.CommandType = CommandType.Text
-                    cmd4.Parameters.AddWithValue("@r", t + 1)
-                    cmd4.Parameters.AddWithValue("@code_f", TextBox1.Text)
-                    cmd4.ExecuteNonQuery()
+                    Dim cmd5 As New SqlClient.SqlCommand
+                    cmd5.Connection = Form_voroda.con
+                    cmd5.CommandText = " update top (1) factor_kharid2 set r=@r where code_f=@code_f and salmali=@salmali and r=@r_old"
+                    cmd5.CommandType = CommandType.Text
+                    cmd5.Parameters.AddWithValue("@r", t + 1)
+                    cmd5.Parameters.AddWithValue("@code_f", TextBox1.Text)
+                    cmd5.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+                    cmd5.Parameters.AddWithValue("@r_old", -1 - Val(DataGridView1.Rows(t).Cells(0).Value.ToString()))
+                    cmd5.ExecuteNonQuery()
                 Next
             End If
 
@@ -272,8 +283,8 @@ Partial Public Class Form_factor_kharid_a
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "factor_kh92")
             If ds.Tables("factor_kh92").Rows.Count > 0 Then
-                TextBox5.Text = ds.Tables("factor_kh92").Rows(0)(0)
-                TextBox4.Text = ds.Tables("factor_kh92").Rows(0)(1)
+                TextBox5.Text = Val(ds.Tables("factor_kh92").Rows(0)(0).ToString)
+                TextBox4.Text = Val(ds.Tables("factor_kh92").Rows(0)(1).ToString)
             End If
             ds = Nothing
             ' Leaves no cell current after rebinding.
