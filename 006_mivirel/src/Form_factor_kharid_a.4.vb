@@ -227,7 +227,9 @@ Partial Public Class Form_factor_kharid_a
             If e.KeyCode = Keys.F8 Then bargasht_sabt()
             If e.KeyCode = Keys.F6 Then print()
 
-            If DataGridView1.Rows.Count > 0 Then
+            ' After t_ch (a save, for example) no cell is current; the cell checks below then
+            ' have nothing to check.
+            If DataGridView1.Rows.Count > 0 AndAlso DataGridView1.CurrentCell IsNot Nothing Then
                 If DataGridView1.ReadOnly = False Then
                     ' The F1 pickers open only while the grid is editable.
                     If (e.KeyCode = Keys.F1 And DataGridView1.CurrentCell.ColumnIndex = 1) Then
@@ -312,7 +314,7 @@ Partial Public Class Form_factor_kharid_a
                 End If
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
