@@ -181,7 +181,7 @@ Partial Public Class Form_factor_kharid_a
             DA.Fill(DS, "pish_farz")
             ' Val treats an empty or non-numeric code2 as 0, which counts as a missing cash
             ' default. In that case sabt1 does not run and focus stays here.
-            If Val(DS.Tables("pish_farz").Rows(0)(0)) = 0 Then
+            If DS.Tables("pish_farz").Rows.Count = 0 OrElse Val(DS.Tables("pish_farz").Rows(0)(0)) = 0 Then
                 Pmsgbox.ShowMessage(1, "پش فرض برای صندوق تعریف نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
             Else
@@ -283,7 +283,7 @@ Partial Public Class Form_factor_kharid_a
                     DA.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                     DA.SelectCommand.CommandType = CommandType.Text
                     DA.Fill(DS, "pish_farz")
-                    If Trim(DS.Tables("pish_farz").Rows(0)(0).ToString) = "" Or Trim(DS.Tables("pish_farz").Rows(1)(0).ToString) = "" Or Trim(DS.Tables("pish_farz").Rows(2)(0).ToString) = "" Then
+                    If DS.Tables("pish_farz").Rows.Count < 3 OrElse (Trim(DS.Tables("pish_farz").Rows(0)(0).ToString) = "" Or Trim(DS.Tables("pish_farz").Rows(1)(0).ToString) = "" Or Trim(DS.Tables("pish_farz").Rows(2)(0).ToString) = "") Then
                         Pmsgbox.ShowMessage(1, " مقادیر پیش فرض تعریف نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                     Else
