@@ -209,6 +209,8 @@ Public Class Form_forosh_amval
             t5.Text = Trim(dt.Rows(0)(5).ToString)
             t7.Text = Trim(dt.Rows(0)(6).ToString)
             ComboBox1.SelectedIndex = Val(dt.Rows(0)("Noe").ToString)
+            code_g_k = Val(dt.Rows(0)(7).ToString)
+            code_m_k = Val(dt.Rows(0)(8).ToString)
 
         Else
             t4.Text = Form_main.data1
@@ -311,7 +313,8 @@ Public Class Form_forosh_amval
             Try
                 cmdinsert.ExecuteNonQuery()
             Catch ex As Exception
-
+                ShowMessage(1, "خطا در ثبت اطلاعات: " & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
             Dim dt2 As DataTable = New DataTable
             dt2 = objDbfunctions.FunQry("select code_a from g_anbar2 where sh_amval='" & Val(t1.Text) & "' and sh_amval not in(select sh_amval from havale_a2 ) " & _
@@ -324,7 +327,7 @@ Public Class Form_forosh_amval
 
             reset()
         Catch ex As Exception
-
+            ShowMessage(1, "خطا در ثبت اطلاعات: " & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub delete()
