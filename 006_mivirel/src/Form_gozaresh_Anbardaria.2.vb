@@ -28,7 +28,8 @@ Partial Public Class Form_gozaresh_Anbardaria
         ' The Shamsi text is converted only to check that it is a date. The filter compares the
         ' original text, with single quotes doubled.
         If IsDate(Form_salmalia.ShamsiToMiladi(Trim(TextBox24.Text))) And IsDate(Form_salmalia.ShamsiToMiladi(Trim(TextBox23.Text))) Then s2 = " and {entegal_anbar.date}  in '" & Replace(Trim(TextBox24.Text), "'", "''") & "' to  '" & Replace(Trim(TextBox23.Text), "'", "''") & "'" Else s2 = ""
-        If Trim(TextBox19.Text) <> "" And Trim(TextBox21.Text) <> "" Then s3 = " and {entegal_anbar.code_a1} in " & Val(Trim(TextBox19.Text)) & " to " & Val(TextBox21.Text) & "" Else s3 = ""
+        ' The origin warehouse runs from TextBox21 (its "from" box) to TextBox19 (its "to" box).
+        If Trim(TextBox21.Text) <> "" And Trim(TextBox19.Text) <> "" Then s3 = " and {entegal_anbar.code_a1} in " & Val(Trim(TextBox21.Text)) & " to " & Val(TextBox19.Text) & "" Else s3 = ""
         If Trim(TextBox17.Text) <> "" And Trim(TextBox5.Text) <> "" Then s4 = " and {entegal_anbar.code_a2} in " & Val(Trim(TextBox17.Text)) & " to " & Val(TextBox5.Text) & "" Else s4 = ""
         ' Zero means "not entered", so the account-range clause is built only when all four parts
         ' are set.
