@@ -29,7 +29,7 @@ Partial Public Class Form_gozaresh_Anbardaria
         ' The voucher number filter applies only when both ends are filled in. Otherwise it is
         ' dropped completely.
         If Trim(Me.t1.Text) <> "" And Trim(Me.t3.Text) <> "" Then
-            s1 = " and {havala_masraf_dakhali1.code_h} in " & Trim(Me.t1.Text) & " to " & Val(Me.t3.Text) & ""
+            s1 = " and {havala_masraf_dakhali1.code_h} in " & Val(Me.t1.Text) & " to " & Val(Me.t3.Text) & ""
         Else
             s1 = ""
         End If
@@ -83,7 +83,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             ' When the general codes are equal or adjacent, no general code lies strictly between
             ' them, so the middle "in" clause is left out. For example, 10 to 12 adds 11 to 11,
             ' but 10 to 11 adds nothing.
-            If code_g_k1 = code_g_k2 Or code_g_k2 - code_g_k1 = 1 Then
+            If code_g_k1 = code_g_k2 Then
+                s6 = " and (( {havala_masraf_dakhali2.code_k_g}=" & code_g_k1 & " and {havala_masraf_dakhali2.code_k_k} >=" & code_k_k1 & ") and ( {havala_masraf_dakhali2.code_k_g}  =" & code_g_k2 & " and   {havala_masraf_dakhali2.code_k_k} <=" & code_k_k2 & ") ) "
+            ElseIf code_g_k2 - code_g_k1 = 1 Then
                 s6 = " and (( {havala_masraf_dakhali2.code_k_g}=" & code_g_k1 & " and {havala_masraf_dakhali2.code_k_k} >=" & code_k_k1 & ") or ( {havala_masraf_dakhali2.code_k_g}  =" & code_g_k2 & " and   {havala_masraf_dakhali2.code_k_k} <=" & code_k_k2 & ") ) "
             Else
                 s6 = " and (( {havala_masraf_dakhali2.code_k_g}=" & code_g_k1 & " and {havala_masraf_dakhali2.code_k_k} >=" & code_k_k1 & ") or ( {havala_masraf_dakhali2.code_k_g}  =" & code_g_k2 & " and   {havala_masraf_dakhali2.code_k_k} <=" & code_k_k2 & ") or({havala_masraf_dakhali2.code_k_g} in " & code_g_k1 + 1 & " to " & code_g_k2 - 1 & ")) "
@@ -128,8 +130,8 @@ Partial Public Class Form_gozaresh_Anbardaria
             r.SetParameterValue("sanad_ta", Trim(Me.TextBox8.Text))
             r.SetParameterValue("m_m_as", Trim(Me.t9.Text))
             r.SetParameterValue("m_m_ta", Trim(Me.t11.Text))
-            r.SetParameterValue("mab_ta", Val(Replace(Me.t17.Text, ",", "")))
-            r.SetParameterValue("mab_as", Val(Replace(Me.t18.Text, ",", "")))
+            r.SetParameterValue("mab_ta", Val(Replace(Me.t18.Text, ",", "")))
+            r.SetParameterValue("mab_as", Val(Replace(Me.t17.Text, ",", "")))
 
             ' The summary report filters on the header total (s8). The detailed report uses line
             ' amounts (s7) instead.
@@ -150,8 +152,8 @@ Partial Public Class Form_gozaresh_Anbardaria
                 r.SetParameterValue("sanad_ta", Trim(Me.TextBox8.Text))
                 r.SetParameterValue("m_m_as", Trim(Me.t9.Text))
                 r.SetParameterValue("m_m_ta", Trim(Me.t11.Text))
-                r.SetParameterValue("mab_ta", Val(Replace(Me.t17.Text, ",", "")))
-                r.SetParameterValue("mab_as", Val(Replace(Me.t18.Text, ",", "")))
+                r.SetParameterValue("mab_ta", Val(Replace(Me.t18.Text, ",", "")))
+                r.SetParameterValue("mab_as", Val(Replace(Me.t17.Text, ",", "")))
 
                 r.RecordSelectionFormula = "{havala_masraf_dakhali1.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
 
