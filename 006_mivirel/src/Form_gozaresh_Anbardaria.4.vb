@@ -38,8 +38,10 @@ Partial Public Class Form_gozaresh_Anbardaria
         If code_g_k1 <> 0 And code_g_k2 <> 0 And code_k_k1 <> 0 And code_k_k2 <> 0 Then
             ' When the groups are more than one apart, the Else branch adds the whole groups
             ' strictly between them; for example, groups 3 and 7 give 4 to 6.
-            If code_g_k1 = code_g_k2 Or code_g_k2 - code_g_k1 = 1 Then
+            If code_g_k1 = code_g_k2 Then
                 s6 = " and (( {g_anbar.code_g_k}=" & code_g_k1 & " and {g_anbar.code_m_k} >=" & code_k_k1 & ") and  ( {g_anbar.code_g_k}  =" & code_g_k2 & " and   {g_anbar.code_m_k} <=" & code_k_k2 & ") ) "
+            ElseIf code_g_k2 - code_g_k1 = 1 Then
+                s6 = " and (( {g_anbar.code_g_k}=" & code_g_k1 & " and {g_anbar.code_m_k} >=" & code_k_k1 & ") or ( {g_anbar.code_g_k}  =" & code_g_k2 & " and   {g_anbar.code_m_k} <=" & code_k_k2 & ")) "
             Else : s6 = " and (( {g_anbar.code_g_k}=" & code_g_k1 & " and {g_anbar.code_m_k} >=" & code_k_k1 & ") or ( {g_anbar.code_g_k}  =" & code_g_k2 & " and   {g_anbar.code_m_k} <=" & code_k_k2 & ") or({g_anbar.code_g_k} in " & code_g_k1 + 1 & " to " & code_g_k2 - 1 & ")) "
             End If
         ElseIf code_g_k1 <> 0 And code_g_k2 <> 0 Then
@@ -76,8 +78,8 @@ Partial Public Class Form_gozaresh_Anbardaria
             crp.SetParameterValue("name_a", Trim(t2.Text))
             crp.SetParameterValue("m_m_as", Trim(t9.Text))
             crp.SetParameterValue("m_m_ta", Trim(t11.Text))
-            crp.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            crp.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            crp.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            crp.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
             ' The base clause keeps only type 'a' rows of the current fiscal year (codesalmali),
             ' then appends the active filters.
@@ -103,8 +105,8 @@ Partial Public Class Form_gozaresh_Anbardaria
 
             crp.SetParameterValue("code_a", Trim(t1.Text))
             crp.SetParameterValue("name_a", Trim(t2.Text))
-            crp.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            crp.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            crp.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            crp.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
             crp.RecordSelectionFormula = "{g_anbar.noe}='a' and {g_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
             Form_gozaresh.CrystalReportViewer1.ReportSource = crp
