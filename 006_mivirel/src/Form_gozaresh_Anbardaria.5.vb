@@ -48,8 +48,10 @@ Partial Public Class Form_gozaresh_Anbardaria
         '''''''''''''''''''''''''''''' code gtoh
         If code_g_k1 <> 0 And code_g_k2 <> 0 And code_k_k1 <> 0 And code_k_k2 <> 0 Then
             '&&&&&&&&&&&&&&&&&&&&&&&&&&&& m3=m4 ya m4 m3 yek fars dare
-            If code_g_k1 = code_g_k2 Or code_g_k2 - code_g_k1 = 1 Then
-                ' Equal or adjacent groups have no group strictly between them, so the middle
+            If code_g_k1 = code_g_k2 Then
+                s6 = (" and (( {g_anbar_m.code_g_k}=" & code_g_k1 & " and {g_anbar_m.code_m_k} >=" & code_k_k1 & ") and ( {g_anbar_m.code_g_k}  =" & code_g_k2 & " and   {g_anbar_m.code_m_k} <=" & code_k_k2 & ") ) ")
+            ElseIf code_g_k2 - code_g_k1 = 1 Then
+                ' Adjacent groups have no group strictly between them, so the middle
                 ' range is left out.
                 s6 = (" and (( {g_anbar_m.code_g_k}=" & code_g_k1 & " and {g_anbar_m.code_m_k} >=" & code_k_k1 & ") or ( {g_anbar_m.code_g_k}  =" & code_g_k2 & " and   {g_anbar_m.code_m_k} <=" & code_k_k2 & ") ) ")
             Else
