@@ -133,8 +133,8 @@ Partial Public Class Form_gozaresh_Anbardaria
             cr_rep_havale_a.SetParameterValue("name_a", Trim(t2.Text))
             cr_rep_havale_a.SetParameterValue("m_m_as", Trim(t9.Text))
             cr_rep_havale_a.SetParameterValue("m_m_ta", Trim(t11.Text))
-            cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
 
             ' Base filter: noe 'a' and the current fiscal year (codesalmali). The optional
@@ -144,6 +144,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             Form_gozaresh.CrystalReportViewer1.ReportSource = cr_rep_havale_a
             ' ShowDialog blocks until the viewer is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            cr_rep_havale_a.Close()
+            cr_rep_havale_a.Dispose()
 
         Else
             If Trim(c1.Text) = Trim(c1.Items(1)) Then
@@ -162,13 +165,16 @@ Partial Public Class Form_gozaresh_Anbardaria
                 cr_rep_havale_a.SetParameterValue("code_a", Trim(t1.Text))
                 cr_rep_havale_a.SetParameterValue("name_a", Trim(t2.Text))
 
-                cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-                cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+                cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+                cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
                 cr_rep_havale_a.RecordSelectionFormula = " {havale_a.noe}='a' and  {havale_a.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = cr_rep_havale_a
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                cr_rep_havale_a.Close()
+                cr_rep_havale_a.Dispose()
 
             Else
                 If Trim(c1.Text) = Trim(c1.Items(2)) Then
@@ -186,13 +192,16 @@ Partial Public Class Form_gozaresh_Anbardaria
                     cr_rep_havale_a.SetParameterValue("m_m_ta", Trim(t11.Text))
                     cr_rep_havale_a.SetParameterValue("code_a", Val(t1.Text))
                     cr_rep_havale_a.SetParameterValue("name_a", Trim(t2.Text))
-                    cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-                    cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+                    cr_rep_havale_a.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+                    cr_rep_havale_a.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
                     cr_rep_havale_a.RecordSelectionFormula = " {havale_a.noe}='a' and  {havale_a.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
 
                     Form_gozaresh.CrystalReportViewer1.ReportSource = cr_rep_havale_a
                     Form_gozaresh.ShowDialog()
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                    cr_rep_havale_a.Close()
+                    cr_rep_havale_a.Dispose()
 
                 End If
             End If
