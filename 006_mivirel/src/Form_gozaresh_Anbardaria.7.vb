@@ -14,10 +14,10 @@ Partial Public Class Form_gozaresh_Anbardaria
         Dim rp2 As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
 
-        If Trim(t1.Text) <> "" And Trim(t3.Text) <> "" Then
+        If Trim(t5.Text) <> "" And Trim(t6.Text) <> "" Then
             ' Crystal "in a to b" includes both ends. Val turns text that does not start with
             ' digits into 0.
-            s1 = " and {havale_a_m.code_h} in " & Val(Trim(t1.Text)) & " to " & Val(t3.Text) & ""
+            s1 = " and {havale_a_m.code_h} in " & Val(Trim(t5.Text)) & " to " & Val(t6.Text) & ""
 
         Else
             s1 = ""
@@ -160,7 +160,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             rep_set.seting(rp, "", "", "", "")
 
 
-            rp.SetParameterValue("ha_as", Trim(t1.Text))
+            rp.SetParameterValue("ha_as", Trim(t5.Text))
             rp.SetParameterValue("ha_ta", Trim(t6.Text))
 
             rp.SetParameterValue("date_as", Trim(t7.Text))
@@ -176,14 +176,15 @@ Partial Public Class Form_gozaresh_Anbardaria
             rp.SetParameterValue("m_m_ta", Trim(t11.Text))
 
             ' Commas are removed before Val, because Val stops at the first non-digit.
-            rp.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            rp.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            rp.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            rp.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
             ' The first report filters amounts on sum_k (s8), while the other two use mab_k (s7).
             rp.RecordSelectionFormula = "{havale_a_m.salmali}=" & modPublic.codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s8
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            rp.Dispose()
 
         ElseIf Trim(c1.Text) = Trim(c1.Items(1)) Then
 
@@ -193,7 +194,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             rep_set.seting(rp1, "", "", "", "")
 
 
-            rp1.SetParameterValue("ha_as", Trim(t1.Text))
+            rp1.SetParameterValue("ha_as", Trim(t5.Text))
             rp1.SetParameterValue("ha_ta", Trim(t6.Text))
             rp1.SetParameterValue("date_as", Trim(t7.Text))
             rp1.SetParameterValue("date_ta", Trim(t8.Text))
@@ -207,13 +208,14 @@ Partial Public Class Form_gozaresh_Anbardaria
             rp1.SetParameterValue("code_a", Trim(t1.Text))
             rp1.SetParameterValue("name_a", Trim(t2.Text))
 
-            rp1.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            rp1.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            rp1.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            rp1.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
             rp1.RecordSelectionFormula = "{havale_a_m.salmali}=" & modPublic.codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp1
             Form_gozaresh.ShowDialog()
+            rp1.Dispose()
 
 
         ElseIf Trim(c1.Text) = Trim(c1.Items(2)) Then
@@ -223,7 +225,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             rep_set.seting(rp2, "", "", "", "")
 
 
-            rp2.SetParameterValue("ha_as", Trim(t1.Text))
+            rp2.SetParameterValue("ha_as", Trim(t5.Text))
             rp2.SetParameterValue("ha_ta", Trim(t6.Text))
             rp2.SetParameterValue("date_as", Trim(t7.Text))
             rp2.SetParameterValue("date_ta", Trim(t8.Text))
@@ -237,13 +239,14 @@ Partial Public Class Form_gozaresh_Anbardaria
             rp2.SetParameterValue("code_a", Val(t1.Text))
             rp2.SetParameterValue("name_a", Trim(t2.Text))
 
-            rp2.SetParameterValue("mab_ta", Val(Replace(t17.Text, ",", "")))
-            rp2.SetParameterValue("mab_as", Val(Replace(t18.Text, ",", "")))
+            rp2.SetParameterValue("mab_ta", Val(Replace(t18.Text, ",", "")))
+            rp2.SetParameterValue("mab_as", Val(Replace(t17.Text, ",", "")))
 
             rp2.RecordSelectionFormula = "{havale_a_m.salmali}=" & modPublic.codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp2
             Form_gozaresh.ShowDialog()
+            rp2.Dispose()
 
 
         End If
