@@ -121,7 +121,14 @@ Public Class Form_gozaresh_control_factora
             ' An aggregate query always returns one row. With no slips in range the max is NULL,
             ' its text is empty, Val gives 0, and the scan does not run.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            ' Counts from 1 up to the highest slip number found. Example: codes 1, 2, 4, 7 give
+            ' A number range is scanned from its lower bound (1 when it is blank); a date range
+            ' from its lowest slip, since lower numbers belong to other dates.
+            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
+                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
+            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
+                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+            End If
+            ' Counts from there up to the highest slip number found. Example: codes 1, 2, 4, 7 give
             ' max 7. Numbers 1 and 2 match and move the cursor, 3 is listed, 4 matches, 5 and 6
             ' are listed, and 7 matches.
             For rez As Integer = ff To maxs
