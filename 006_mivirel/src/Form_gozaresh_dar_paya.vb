@@ -20,6 +20,16 @@ Public Class Form_gozaresh_dar_paya
     End Sub
 
     ''' <summary>
+    ''' First number of the missing-number list: the start of the code range, or the first stored
+    ''' code in anbar2 when the date range is used.
+    ''' </summary>
+    Private Function first_code(ByVal ds As DataSet) As Integer
+        If Form_contorl_dar_pay.RadioButton1.Checked = True Then Return Math.Max(1, CInt(Val(Form_contorl_dar_pay.TextBox1.Text)))
+        If ds.Tables("anbar2").Rows.Count > 0 Then Return CInt(Val(ds.Tables("anbar2").Rows(0).Item(0).ToString))
+        Return 1
+    End Function
+
+    ''' <summary>
     ''' Fills the grid for the daryaft tables. Each enabled check box on Form_contorl_dar_pay adds
     ''' one list in its own column.
     ''' </summary>
@@ -83,7 +93,7 @@ Public Class Form_gozaresh_dar_paya
             ' Builds the missing-number list in column 0. If nothing matches, max() returns NULL,
             ' ToString gives "", Val gives 0, and the loop does not run. For example, codes 1, 2,
             ' 4 and 7 give a max of 7 and list 3, 5 and 6.
-            For i1 As Integer = 1 To CInt(Val(ds.Tables("anbar1").Rows(0).Item(0).ToString))
+            For i1 As Integer = first_code(ds) To CInt(Val(ds.Tables("anbar1").Rows(0).Item(0).ToString))
 
                 halghe = i1
 
@@ -290,7 +300,7 @@ Public Class Form_gozaresh_dar_paya
                 adptr.SelectCommand.CommandType = CommandType.Text
                 adptr.Fill(ds, "anbar2")
             End If
-            For i1 As Integer = 1 To CInt(Val(ds.Tables("anbar1").Rows(0).Item(0).ToString))
+            For i1 As Integer = first_code(ds) To CInt(Val(ds.Tables("anbar1").Rows(0).Item(0).ToString))
                 halghe = i1
                 If halghe = Val(ds.Tables("anbar2").Rows(lamp).Item(0).ToString) Then
                     lamp += 1
@@ -308,7 +318,7 @@ Public Class Form_gozaresh_dar_paya
                 adptr.SelectCommand.CommandType = CommandType.Text
                 adptr.Fill(ds, "anbar3")
             Else
-                adptr.SelectCommand.CommandText = "SELECT code_p FROM pardakht1 where   salmali=@salmali and date between @az_date and @ta_date and (vaghe_nagde = 0 or vaghe_nagde is null)    and code_p not in (SELECT code_p FROM pardakht2 where   salmali=@salmali) and code_p not in (SELECT code_p FROM pardakht3 where   salmali=@salmali) and code_p between @az_code and @ta_code  order by code_p  "
+                adptr.SelectCommand.CommandText = "SELECT code_p FROM pardakht1 where   salmali=@salmali and date between @az_date and @ta_date and (vaghe_nagde = 0 or vaghe_nagde is null)    and code_p not in (SELECT code_p FROM pardakht2 where   salmali=@salmali) and code_p not in (SELECT code_p FROM pardakht3 where   salmali=@salmali)  order by code_p  "
                 adptr.SelectCommand.CommandType = CommandType.Text
                 adptr.Fill(ds, "anbar3")
             End If
@@ -453,10 +463,10 @@ Public Class Form_gozaresh_dar_paya
 
         Try
 
-            ' Column 0 holds numbers that have no voucher, and columns 3 and 4 are also ignored.
+            ' Column 0 holds numbers that have no voucher, and columns 3 and 5 are also ignored.
             ' In any other column the cell value is taken as the voucher number. An empty cell
             ' makes Value.ToString throw, and the Catch means nothing opens.
-            If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 4 Or DataGridView1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+            If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 5 Or DataGridView1.CurrentCell.ColumnIndex = 0 Then Exit Sub
             If Form_moro_daryaft_pardakhta.TabControl1.SelectedTab.Name = "TabItem1" Then
                 ' TabItem1 opens the value in Form_daryaft_a. The same tab test as in the Shown
                 ' handler keeps the voucher type matched to the grid contents.
