@@ -103,7 +103,7 @@ Partial Public Class Form_gozaresh_factora
                 ' and the rest to code_m. For example, "12345" gives code_k 123 and code_m 45. The
                 ' three branches follow the same start/end/between layout as the group/item range.
                 If Trim(TextBox28.Text) <> "" And Trim(TextBox24.Text) <> "" Then
-                    If Mid(Trim(TextBox24.Text), 1, 2) = Mid(Trim(TextBox28.Text), 1, 2) Then
+                    If Mid(Trim(TextBox24.Text), 1, 3) = Mid(Trim(TextBox28.Text), 1, 3) Then
                         s6 = " and (( {factor_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") and ( {factor_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_kharid.code_m} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                     Else
                         If (Val(Mid(Trim(TextBox24.Text), 1, 3)) - Val(Mid(Trim(TextBox28.Text), 1, 3))) = 1 Then
@@ -111,7 +111,7 @@ Partial Public Class Form_gozaresh_factora
                         Else
                             ' Whole code_k values strictly between the two ends are added.
                             ' Example: 101... to 104... adds code_k 102 to 103 in full.
-                            s6 = " and (( {factor_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_kharid. code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_kharid.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
+                            s6 = " and (( {factor_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_kharid.code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_kharid.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
                         End If
                     End If
                 Else
@@ -175,7 +175,7 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox28.Text) <> "" And Trim(TextBox24.Text) <> "" Then
-                    If Mid(Trim(TextBox24.Text), 1, 2) = Mid(Trim(TextBox28.Text), 1, 2) Then
+                    If Mid(Trim(TextBox24.Text), 1, 3) = Mid(Trim(TextBox28.Text), 1, 3) Then
                         ' In the sale tables the customer code is split into code1 (first three
                         ' characters) and code2 (the rest), not code_k/code_m.
                         s6 = " and (( {factor_forosh.code1}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_forosh.code2} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") and ( {factor_forosh.code1}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_forosh.code2} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
@@ -192,7 +192,7 @@ Partial Public Class Form_gozaresh_factora
 
                 ' The sales-agent range (code_b) exists only for sales and sale returns.
                 If Trim(TextBox26.Text) <> "" And Trim(TextBox22.Text) <> "" Then
-                    s7 = " and {factor_forosh.code_b} in " & Trim(TextBox22.Text) & " to " & Trim(TextBox26.Text) & ""
+                    s7 = " and {factor_forosh.code_b} in " & Trim(TextBox26.Text) & " to " & Trim(TextBox22.Text) & ""
                 Else
                     s7 = ""
                 End If
@@ -334,7 +334,7 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox26.Text) <> "" And Trim(TextBox22.Text) <> "" Then
-                    s7 = " and {factor_b_forosh.code_b} in " & Trim(TextBox22.Text) & " to  " & Trim(TextBox26.Text) & ""
+                    s7 = " and {factor_b_forosh.code_b} in " & Trim(TextBox26.Text) & " to  " & Trim(TextBox22.Text) & ""
                 Else
                     s7 = ""
                 End If
