@@ -114,7 +114,13 @@ Partial Public Class Form_gozarsh_amval
         ' Every fragment starts with " and", so the fixed noe clause must come first.
         r.RecordSelectionFormula = "  {daftar_amval.noe}='b'  " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & sal_mali
         Form_gozaresh.CrystalReportViewer1.ReportSource = r
-        Form_gozaresh.ShowDialog()
+        Try
+            Form_gozaresh.ShowDialog()
+        Finally
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            r.Close()
+            r.Dispose()
+        End Try
     End Sub
 
 End Class
