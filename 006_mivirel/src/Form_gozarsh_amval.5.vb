@@ -211,6 +211,9 @@ Partial Public Class Form_gozarsh_amval
         rep.RecordSelectionFormula = "  {daftar_amval.noe}='b' " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & s_salmali
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
     End Sub
 
 
