@@ -183,6 +183,9 @@ Partial Public Class Form_gozarsh_amval
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         ' This is modal, so the click handler only finishes after the viewer is closed.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
 
     End Sub
 End Class
