@@ -182,5 +182,8 @@ Partial Public Class Form_gozarsh_amval
         Form_gozaresh.CrystalReportViewer1.ReportSource = rprt
         ' The shared report form opens modally, so this click returns only after it is closed.
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rprt.Close()
+        rprt.Dispose()
     End Sub
 End Class
