@@ -69,14 +69,15 @@ Public Class Form_gozarsh_cotrol_asnada
                 sqladapter.Fill(ds, "anbar2")
             End If
 
-            ' Gap scan for missing voucher numbers. z runs from 1 to the largest code_s, and t
-            ' walks the ascending list in anbar2, moving on only when z matches the code at t. Any
-            ' z without a match is written to column 0. For example, codes 1, 2, 4, 7 give a
-            ' maximum of 7 and report 3, 5 and 6. The scan always starts at 1, never at @code1,
-            ' and it expects each code_s to appear once in the list. When no voucher matches,
-            ' max() still returns one row holding NULL, which Val turns into 0, so the loop does
-            ' not run.
-            For z = 1 To Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
+            ' Gap scan for missing voucher numbers. z runs from the smallest to the largest
+            ' code_s, and t walks the ascending list in anbar2, moving on only when z matches the
+            ' code at t. Any z without a match is written to column 0. For example, codes 1, 2,
+            ' 4, 7 give a maximum of 7 and report 3, 5 and 6. The scan starts at the first code in
+            ' the list, never at @code1, and it expects each code_s to appear once in the list.
+            ' When no voucher matches, max() still returns one row holding NULL, which Val turns
+            ' into 0, so the loop does not run.
+            If ds.Tables("anbar2").Rows.Count > 0 Then z = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+            For z = z To Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
                 If z = Val(ds.Tables("anbar2").Rows(t).Item(0).ToString) Then
                     t = t + 1
                 Else
