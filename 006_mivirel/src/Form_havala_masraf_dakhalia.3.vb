@@ -223,6 +223,7 @@ Partial Public Class Form_havala_masraf_dakhalia
                 End If
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -280,12 +281,12 @@ Partial Public Class Form_havala_masraf_dakhalia
         End If
         ' Val returns 0 for empty or non-numeric text, so all of these get the missing-quantity
         ' warning.
-        If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 6 AndAlso Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
             j = DataGridView1.CurrentCell.RowIndex
             k = DataGridView1.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -299,7 +300,7 @@ Partial Public Class Form_havala_masraf_dakhalia
         Dim ds As New DataSet
         da.SelectCommand = New SqlCommand
         da.SelectCommand.Connection = Form_voroda.con
-        ' The stock-sign, size and total-length checks run only after column 6 has been edited.
+        ' The stock-sign, quantity-size and total-length checks run only after column 6 has been edited.
         If DataGridView1.CurrentCell.ColumnIndex = 6 Then
             da.SelectCommand.CommandText = "SELECT forosh_ba_mojode_manfi FROM sabt_asnad "
             da.SelectCommand.CommandType = CommandType.Text
@@ -325,17 +326,6 @@ Partial Public Class Form_havala_masraf_dakhalia
             End If
 
             Try
-                If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentCell.Value.ToString) > 99999999999.99 Then
-                    Pmsgbox.ShowMessage(1, " مبلغ وارده بیشتر از یازده رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                    DataGridView1.CurrentCell.Value = 0
-                    DataGridView1.CurrentRow.Cells(7).Value = 0
-                    j = DataGridView1.CurrentCell.RowIndex
-                    k = DataGridView1.CurrentCell.ColumnIndex
-                End If
-            Catch ex As Exception
-            End Try
-
-            Try
                 ' Quantities above 9,999,999.99 are reset to 0.
                 If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentCell.Value.ToString) > 9999999.99 Then
                     Pmsgbox.ShowMessage(1, " تعداد وارده بیشتر از هفت رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -358,6 +348,17 @@ Partial Public Class Form_havala_masraf_dakhalia
             End If
             ds = Nothing
         End If
+
+        Try
+            If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentCell.Value.ToString) > 99999999999.99 Then
+                Pmsgbox.ShowMessage(1, " مبلغ وارده بیشتر از یازده رقم می باشد  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                DataGridView1.CurrentCell.Value = 0
+                DataGridView1.CurrentRow.Cells(7).Value = 0
+                j = DataGridView1.CurrentCell.RowIndex
+                k = DataGridView1.CurrentCell.ColumnIndex
+            End If
+        Catch ex As Exception
+        End Try
 
         ' Column 8 is round(quantity, 2) × round(price, 2), then rounded to a whole number.
         ' Math.Round without digits rounds halves to even: 2.5 × 1 gives 2, and 1.5 × 3.33 = 4.995
