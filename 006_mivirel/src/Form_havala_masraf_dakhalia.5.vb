@@ -278,7 +278,12 @@ Partial Public Class Form_havala_masraf_dakhalia
 
     Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox5.TextChanged
         ' Keeps up to two decimal places, unlike TextBox4.
-        TextBox5.Text = Format(Val(Replace(TextBox5.Text, ",", "")), "###,###,###,###,###,#.##")
+        Dim p As Integer = InStr(TextBox5.Text, ".")
+        If p > 0 Then
+            TextBox5.Text = Format(Val(Replace(Mid(TextBox5.Text, 1, p - 1), ",", "")), "###,###,###,###,###,##0") & Mid(TextBox5.Text, p, 3)
+        Else
+            TextBox5.Text = Format(Val(Replace(TextBox5.Text, ",", "")), "###,###,###,###,###,#.##")
+        End If
         TextBox5.SelectionStart = Len(TextBox5.Text)
         If TextBox5.Text = "0" Then TextBox5.Clear()
     End Sub
@@ -302,6 +307,7 @@ Partial Public Class Form_havala_masraf_dakhalia
             mojo = objDbfunctions.FunQry("SELECT t_m FROM kardaks where t_m<0 ", ClsFunction.DataType.DataTable)
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 
