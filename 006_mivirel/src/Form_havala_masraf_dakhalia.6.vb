@@ -90,6 +90,9 @@ erja:
         ' Commas are stripped first because Val stops at the first comma. Example: "1,234567.5"
         ' becomes "1,234,567.5". Setting Text raises this event again, and the second pass gives
         ' the same string.
+        ' A lone zero, a trailing point or a trailing zero after the point is left as typed.
+        Dim t As String = Trim(TextBox21.Text)
+        If t = "0" OrElse t.EndsWith(".") OrElse (t.Contains(".") AndAlso t.EndsWith("0")) Then Exit Sub
         TextBox21.Text = Format(Val(Replace(TextBox21.Text, ",", "")), "###,###,###,###,###,#.##")
         ' Reassigning Text moves the caret, so it is put back at the end for continued typing.
         TextBox21.SelectionStart = Len(TextBox21.Text)
