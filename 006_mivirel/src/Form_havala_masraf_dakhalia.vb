@@ -55,12 +55,12 @@ Partial Public Class Form_havala_masraf_dakhalia
     ''' </summary>
     Sub db_show()
 
-        ' Commits any pending cell edit before the grid is unbound. If the commit throws, nothing
-        ' is reloaded, so the user's edit stays in the grid.
+        ' Commits any pending cell edit before the grid is unbound. If the commit throws, the
+        ' pending edit is discarded and the lines are still reloaded.
         Try
             DataGridView1.EndEdit()
         Catch ex As Exception
-            Exit Sub
+            DataGridView1.CancelEdit()
         End Try
         DataGridView1.DataSource = Nothing
         Dim con_adapter_c_r As New SqlDataAdapter
