@@ -56,7 +56,7 @@ Public Class Form_karbara
     End Sub
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView1.CurrentRow IsNot Nothing Then
             Form_tarif_karbar_a.TextBox1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
             Form_tarif_karbar_a.TextBox2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
             ' Puts the caret after the copied code in the target box.
@@ -66,7 +66,7 @@ Public Class Form_karbara
         ' Arrow keys move focus along grid, name box, code box. Right goes toward the code box and
         ' Left goes back toward the grid.
         If e.KeyCode = Keys.Right Then
-            DataGridView1.CurrentRow.Selected = False
+            If DataGridView1.CurrentRow IsNot Nothing Then DataGridView1.CurrentRow.Selected = False
             Me.ActiveControl = Me.TextBox2
         End If
     End Sub
@@ -167,7 +167,7 @@ Public Class Form_karbara
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Right Then Me.ActiveControl = Me.TextBox1
         If e.KeyCode = Keys.Left Then
-            DataGridView1.CurrentRow.Selected = True
+            If DataGridView1.CurrentRow IsNot Nothing Then DataGridView1.CurrentRow.Selected = True
             Me.ActiveControl = Me.DataGridView1
         End If
     End Sub
