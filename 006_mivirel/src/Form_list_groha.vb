@@ -73,6 +73,14 @@ Public Class Form_list_groha
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' The dialog is hidden, not disposed, when it closes, so noe is cleared here: only the stock
+    ''' report sets it before opening, and the goods form and the invoice report open it with 0.
+    ''' </summary>
+    Private Sub Form_list_groha_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        noe = 0
+    End Sub
+
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
         Dim sa As New SqlDataAdapter
@@ -164,6 +172,9 @@ Public Class Form_list_groha
     End Sub
 
     Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
+        ' noe as the dialog was opened with: Me.Close() below may raise FormClosed, which clears noe,
+        ' before the second block reads it.
+        Dim noe1 As Integer = noe
         If e.KeyCode = Keys.Enter And DataGridView1.RowCount > 0 Then
             If noe = 1 Then
                 Form_gozarsh_anbar.t1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
@@ -180,9 +191,9 @@ Public Class Form_list_groha
             End If
             Me.Close()
         End If
-        ' Close does not leave this handler, so after the noe block above this block also runs on
-        ' the same Enter and writes the code into the goods or invoice-report form.
-        If e.KeyCode = Keys.Enter And DataGridView1.RowCount > 0 Then
+        ' Close does not leave this handler, so this block runs on the same Enter only when noe
+        ' names no report field, and writes the code into the goods or invoice-report form.
+        If e.KeyCode = Keys.Enter And DataGridView1.RowCount > 0 And (noe1 < 1 Or noe1 > 4) Then
             If Form_gozaresh_factora.Visible = False Then
                 Form_tarif_kala_a.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
                 Form_tarif_kala_a.TextBox4.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
@@ -209,8 +220,8 @@ Public Class Form_list_groha
         If e.KeyCode = Keys.Right Then
             ' The Try absorbs the error when the grid is empty and CurrentRow is Nothing.
             Try
-                DataGridView1.CurrentRow.Selected = False
                 Me.ActiveControl = TextBox2
+                DataGridView1.CurrentRow.Selected = False
 
             Catch ex As Exception
 
@@ -221,6 +232,7 @@ Public Class Form_list_groha
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         If DataGridView1.DisplayedRowCount(True) > 0 Then
 
+            If noe < 1 Or noe > 4 Then
             If Form_gozaresh_factora.Visible = False Then
                 Form_tarif_kala_a.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
                 Form_tarif_kala_a.TextBox4.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
@@ -248,8 +260,9 @@ Public Class Form_list_groha
                 End If
 
             End If
-            ' Runs after the goods or invoice fields above, so a double-click can fill both
-            ' targets.
+            End If
+            ' The goods or invoice fields above are filled only when noe names no report field, so
+            ' a double-click fills one target.
             If noe = 1 Then
                 Form_gozarsh_anbar.t1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
             End If
