@@ -200,7 +200,7 @@ Public Class Form_list_hasab_moeina
                     Dataadapter1.SelectCommand.CommandType = CommandType.Text
                 End If
 
-            Else
+            ElseIf Form_search_sanad_kol_a.TextBox14.Text = "4" Then
                 If TextBox1.Text <> "" Then
                     Dataadapter1.SelectCommand.CommandText = "SELECT code2,name2 FROM hasab_moein where (code2 like '%' + @search + '%') and code1=" & Val(Form_search_sanad_kol_a.TextBox13.Text) & " and  salmali=@salmali"
                 Else
@@ -299,7 +299,7 @@ Public Class Form_list_hasab_moeina
                     Dataadapter1.SelectCommand.CommandText = "SELECT code2,name2 FROM hasab_moein where code1=" & Val(Form_search_sanad_kol_a.TextBox6.Text) & " and  salmali=@salmali"
                     Dataadapter1.SelectCommand.CommandType = CommandType.Text
                 End If
-            Else
+            ElseIf Form_search_sanad_kol_a.TextBox14.Text = "4" Then
                 If TextBox2.Text <> "" Then
                     Dataadapter1.SelectCommand.CommandText = "SELECT code2,name2 FROM hasab_moein where (name2 like '%' + @search + '%') and code1=" & Val(Form_search_sanad_kol_a.TextBox13.Text) & " and  salmali=@salmali"
                 Else
