@@ -107,11 +107,12 @@ Partial Public Class Form_main
         Try
             Dim cmdf As New SqlClient.SqlCommand()
             cmdf.Connection = con
-            ' Marks the login row sal='false', matching code and the trimmed password as typed.
+            ' Marks the login row sal='false', matching code and the Translate result of the
+            ' trimmed typed password.
             ' Any error is swallowed so the login form is still closed.
             cmdf.CommandText = " update vorod set sal='false'where code=@code and ramze=@ramze"
             cmdf.Parameters.AddWithValue("@code", Trim(Form_voroda.TextBox3.Text))
-            cmdf.Parameters.AddWithValue("@ramze", Trim(Form_voroda.TextBox2.Text))
+            cmdf.Parameters.AddWithValue("@ramze", Form_tarif_karbar_a.Translate(Trim(Form_voroda.TextBox2.Text)))
             cmdf.CommandType = CommandType.Text
             cmdf.ExecuteNonQuery()
         Catch ex As Exception
