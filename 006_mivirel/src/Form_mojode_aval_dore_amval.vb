@@ -115,6 +115,12 @@ Partial Public Class Form_mojode_aval_dore_amval
         End Try
     End Function
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     Private Function data() As Boolean
         data = False
         Dim sanat, roz As Integer
@@ -164,9 +170,9 @@ Partial Public Class Form_mojode_aval_dore_amval
             ' NULL on either side means there is no bound on that side.
             If Not IsDBNull(objDS.Tables("max").Rows(0).Item(0)) Then
                 If Not IsDBNull(objDS.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(objDS.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(objDS.Tables("min").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(objDS.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(objDS.Tables("min").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 ' A date after Form_main.data1 is accepted only when the user
                                 ' answers Yes.
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, vbOKOnly) = System.Windows.Forms.DialogResult.Yes Then
@@ -189,8 +195,8 @@ Partial Public Class Form_mojode_aval_dore_amval
                     End If
 
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(objDS.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(objDS.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, vbOKOnly) = System.Windows.Forms.DialogResult.Yes Then data = True
                         Else
                             data = True
@@ -203,8 +209,8 @@ Partial Public Class Form_mojode_aval_dore_amval
                 End If
             Else
                 If Not IsDBNull(objDS.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(objDS.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) <= MiladiDate(objDS.Tables("min").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, vbOKOnly) = System.Windows.Forms.DialogResult.Yes Then data = True
                         Else
                             data = True
@@ -214,7 +220,7 @@ Partial Public Class Form_mojode_aval_dore_amval
                         data = True
                     End If
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                         If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, vbOKOnly) = System.Windows.Forms.DialogResult.Yes Then data = True
                     Else
                         data = True
