@@ -140,7 +140,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
         ' Worked example: 1234567 pads to "000000001234567"; Int(7/3+0.99)=3 groups.
         ' Mtrow(4)="234" (thousands), Mtrow(3)="001" (millions), Mtrow(2)=0. The result is the
         ' millions word for 1, then " و ", then the thousands word for 234. The 567 is dropped.
-        For Cnt = (1) To (Int(LenNum / 3 + 0.99))
+        For Cnt = (1) To (Math.Min(4, Int(LenNum / 3 + 0.99)))
             Mtrow(4 - Cnt + 1) = Val(Mid(StrNum, 3 * (4 - Cnt) + 1, 3))
         Next
         NegAdad = False
