@@ -70,7 +70,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
                     cm.Connection = Form_voroda.con
 
 
-                    cm.CommandText = " delete from mojode_aval_dore_amval_vahedha where r=@r and code=@code "
+                    cm.CommandText = " delete from mojode_aval_dore_amval_vahedha where " & shartsalmalideh & " r=@r and code=@code "
                     cm.Parameters.AddWithValue("@r", DataGridView1.CurrentRow.Cells(0).Value)
                     cm.Parameters.AddWithValue("@code", TextBox1.Text)
 
