@@ -22,6 +22,12 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
     Dim i As Integer
     Dim j As Integer
     Dim k As Integer
+    ''' <summary>The asset number (column 3) as it was before the cell's edit began.</summary>
+    Dim sh_amval_ghabl As Object
+
+    Private Sub DataGridView1_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
+        If e.ColumnIndex = 3 Then sh_amval_ghabl = DataGridView1.Rows(e.RowIndex).Cells(3).Value
+    End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
@@ -52,7 +58,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
             test_code_kala()
         End If
         ' A zero asset number is an error only when sabt_asnad has a row with ShAmval='1'.
-        If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(DataGridView1.CurrentRow.Cells(3).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(3).Value)) = 0 Then
             Dim dtmoin As New DataTable
             dtmoin = objDbfunctions.FunQry("SELECT *  FROM   sabt_asnad where ShAmval='1' ", ClsFunction.DataType.DataTable)
 
@@ -68,7 +74,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
 
             End If
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(DataGridView1.CurrentRow.Cells(3).Value.ToString) > 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(3).Value)) > 0 Then
             Dim dtmoin As New DataTable
             Dim dtmoin1 As New DataTable
             Dim dtmoin2 As New DataTable
@@ -93,6 +99,8 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
 
                 Pmsgbox.ShowMessage(1, "شماره اموال تکراری می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Me.DataGridView1.CancelEdit()
+                ' The edit has already ended, so the number it began with is put back.
+                DataGridView1.CurrentCell.Value = If(sh_amval_ghabl, 0)
 
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -110,7 +118,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
             code_hasab_t()
 
         End If
-        If DataGridView1.CurrentCell.ColumnIndex = 10 And Val(DataGridView1.CurrentRow.Cells(10).Value.ToString) = 0 Then
+        If DataGridView1.CurrentCell.ColumnIndex = 10 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)) = 0 Then
 
 
             j = DataGridView1.CurrentCell.RowIndex
@@ -161,7 +169,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
         End Try
         ' The line total is price times quantity, each rounded to 2 decimals, then rounded to a
         ' whole number. Example: 1500.456 x 3 becomes 1500.46 x 3 = 4501.38, stored as 4501.
-        DataGridView1.CurrentRow.Cells(11).Value = Math.Round((Math.Round((Val(DataGridView1.CurrentRow.Cells(10).Value.ToString())), 2) * Math.Round(Val(DataGridView1.CurrentRow.Cells(9).Value.ToString()), 2)))
+        DataGridView1.CurrentRow.Cells(11).Value = Math.Round((Math.Round((Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value))), 2) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value)), 2)))
         ' A total over 12 digits zeroes both the current cell, which may be price or quantity, and
         ' the total.
         If Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) > 999999999999 Then
@@ -230,8 +238,8 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
                 ' is filled and the total is non-zero. The selection then returns to column 0 of
                 ' the last row.
                 If Me.DataGridView1.ReadOnly = False And DataGridView1.CurrentCell.RowIndex = DataGridView1.Rows.Count - 1 And DataGridView1.CurrentCell.ColumnIndex = 10 _
-                And Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) <> "" _
-                And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) <> 0 Then
+                And Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(2).Value)) <> "" _
+                And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(11).Value)) <> 0 Then
 
 
                     insert1()
@@ -243,8 +251,8 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
                     test_code_kala1()
                 End If
                 ' On Enter the total is recomputed without the rounding used in CellEndEdit.
-                DataGridView1.CurrentRow.Cells(11).Value = Val(DataGridView1.CurrentRow.Cells(10).Value.ToString()) * Val(DataGridView1.CurrentRow.Cells(9).Value.ToString())
-                If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(DataGridView1.CurrentRow.Cells(3).Value.ToString) = 0 Then
+                DataGridView1.CurrentRow.Cells(11).Value = Val(Convert.ToString(DataGridView1.CurrentRow.Cells(10).Value)) * Val(Convert.ToString(DataGridView1.CurrentRow.Cells(9).Value))
+                If DataGridView1.CurrentCell.ColumnIndex = 3 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(3).Value)) = 0 Then
                     Dim dtsh_m As New DataTable
                     dtsh_m = objDbfunctions.FunQry("SELECT *  FROM   sabt_asnad where ShAmval='1' ", ClsFunction.DataType.DataTable)
 
@@ -269,7 +277,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
                     code_hasab_t()
 
                 End If
-                If DataGridView1.CurrentCell.ColumnIndex = 10 And Val(DataGridView1.CurrentRow.Cells(11).Value.ToString) = 0 Then
+                If DataGridView1.CurrentCell.ColumnIndex = 10 And Val(Convert.ToString(DataGridView1.CurrentRow.Cells(11).Value)) = 0 Then
 
 
                     j = DataGridView1.CurrentCell.RowIndex
