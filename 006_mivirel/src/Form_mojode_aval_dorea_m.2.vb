@@ -28,10 +28,9 @@ Partial Public Class Form_mojode_aval_dorea_m
             x = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
             y = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
 
-            ' The range check compares the trimmed date strings as text, not as dates. It orders
-            ' correctly only when both sides use the same zero-padded layout: "1402/09/01" sorts
-            ' before "1402/10/01", but "1402/9/01" sorts after it.
-            If Trim(TextBox2.Text) >= Trim(ds.Tables("sal_mali1").Rows(0).Item(2).ToString) And Trim(TextBox2.Text) <= Trim(ds.Tables("sal_mali1").Rows(0).Item(3).ToString) Then
+            ' The range check uses the day differences x and y, so it compares dates rather than
+            ' text and does not depend on zero-padded months or days.
+            If x <= 0 And y >= 0 Then
                 ' With no entry code yet, neighbours are found relative to max_code(). Otherwise
                 ' they are found relative to the code typed in TextBox1.
                 If Trim(TextBox1.Text) = "" Then
@@ -92,7 +91,7 @@ Partial Public Class Form_mojode_aval_dorea_m
                                 ' system date" prompt.
                                 If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
-                                        Me.ActiveControl = TextBox6
+                                        flag = True
                                     End If
                                 Else
                                     flag = True
@@ -200,7 +199,7 @@ Partial Public Class Form_mojode_aval_dorea_m
     End Sub
     ''' <summary>
     ''' Creates the header row with r = 1 only when there is no entry code and the grid is empty.
-    ''' Exceptions are swallowed, so a failed insert leaves TextBox1 empty.
+    ''' Exceptions are shown to the user, and a failed insert leaves TextBox1 empty.
     ''' </summary>
     Private Sub insert()
         Try
@@ -219,6 +218,7 @@ Partial Public Class Form_mojode_aval_dorea_m
                 TextBox1.Text = max_code() - 1
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     ''' <summary>
@@ -243,6 +243,7 @@ Partial Public Class Form_mojode_aval_dorea_m
                 TextBox22.Text = Trim(TextBox1.Text)
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub sabt1()
@@ -307,10 +308,11 @@ Partial Public Class Form_mojode_aval_dorea_m
             da.SelectCommand = New SqlCommand()
             da.SelectCommand.Connection = Form_voroda.con
 
-            ' Any existing row for this warehouse in the fiscal year counts as an opening-stock
-            ' entry already made, so the code is cleared.
-            da.SelectCommand.CommandText = "SELECT * FROM mojode_aval_dore_m where code_a= @code_a and ( salmali=@salmali)"
+            ' Any existing row for this warehouse in the fiscal year under another entry code
+            ' counts as an opening-stock entry already made, so the code is cleared.
+            da.SelectCommand.CommandText = "SELECT * FROM mojode_aval_dore_m where code_a= @code_a and ( salmali=@salmali) and code<>@code"
             da.SelectCommand.Parameters.AddWithValue("@code_a", Val(TextBox6.Text))
+            da.SelectCommand.Parameters.AddWithValue("@code", CStr(Val(TextBox1.Text)))
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
 
             da.SelectCommand.CommandType = CommandType.Text
@@ -328,8 +330,8 @@ Partial Public Class Form_mojode_aval_dorea_m
         End If
 
         If e.KeyCode = Keys.Up Then
-            Me.ActiveControl = TextBox6
-            TextBox1.SelectionStart = Len(TextBox6.Text)
+            Me.ActiveControl = TextBox2
+            TextBox2.SelectionStart = Len(TextBox2.Text)
 
 
         End If
