@@ -316,8 +316,10 @@ Partial Public Class Form_mojode_aval_dorea_m
     End Sub
 
     Private Sub TextBox5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.TextChanged
-        ' Commas are stripped and the value is regrouped on every change, so typing "12345" shows
-        ' "12,345". Val stops at the first non-numeric character.
+        ' Commas are stripped and the value is regrouped on every change without a decimal point,
+        ' so typing "12345" shows "12,345". Val stops at the first non-numeric character.
+        ' Once a decimal point is typed the text is left as entered, so fractions can be typed.
+        If TextBox5.Text.Contains(".") Then Exit Sub
         TextBox5.Text = Format(Val(Replace(TextBox5.Text, ",", "")), "###,###,###,###,###,#.##")
         ' Reassigning Text resets the caret, so it is put back at the end for further typing.
         TextBox5.SelectionStart = Len(TextBox5.Text)
@@ -417,6 +419,7 @@ Function Adad(ByVal Number As Double) As String
     Dim corrector As Byte
     If Number = 0 Then
       Adad = "صفر"
+      Exit Function
     End If
 
 
