@@ -23,19 +23,6 @@ Partial Public Class Form_mojode_aval_dorea_r1
             If Val(TextBox10.Text) = 0 Then
                 If Pmsgbox.ShowMessage(1, "آیا می خواهید موجود اول دوره از سال قبل بازیابی شود", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
 
-                    Dim cmd = New SqlCommand
-                    cmd.Connection = Form_voroda.con
-
-                    ' This delete runs before the Try and before the previous year is looked up,
-                    ' so existing rows are removed even when no earlier year is found and nothing
-                    ' is re-inserted.
-                    cmd.CommandText = " delete from mojode_aval_dore where  code_a=@code_a and  salmali=@salmali"
-                    ' Val turns non-numeric text into 0, so the parameter becomes "0" rather than
-                    ' failing.
-                    cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox6.Text.ToString)))
-                    cmd.Parameters.AddWithValue("@salmali", CStr(codesalmali))
-                    cmd.CommandType = CommandType.Text
-                    cmd.ExecuteNonQuery()
                     TextBox1.Text = ""
                     Try
                         Dim dt_mojode As New DataTable
@@ -48,6 +35,17 @@ Partial Public Class Form_mojode_aval_dorea_r1
                         End If
                         If dt_sal11.Rows.Count > 0 Then
                             salmali_gabli = Val(dt_sal11.Rows(0)(0).ToString)
+                            Dim cmd = New SqlCommand
+                            cmd.Connection = Form_voroda.con
+
+                            ' Existing rows are deleted only once the previous year has been found.
+                            cmd.CommandText = " delete from mojode_aval_dore where  code_a=@code_a and  salmali=@salmali"
+                            ' Val turns non-numeric text into 0, so the parameter becomes "0" rather than
+                            ' failing.
+                            cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox6.Text.ToString)))
+                            cmd.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+                            cmd.CommandType = CommandType.Text
+                            cmd.ExecuteNonQuery()
                             Dim dt_mojodea3 As New DataTable
                             Dim dt_mojodeaz As New DataTable
 
@@ -110,10 +108,10 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
                                         Form_kardaks_kalaa1.salmali = CStr(salmali_gabli)
                                         Form_kardaks_kalaa1.kardaks()
-                                        ' Rows with a zero balance are skipped. t_m and m_v_m are
+                                        ' Rows with a zero remaining quantity are skipped. t_m is
                                         ' compared after rounding to 2 decimals, so 0.004 counts
                                         ' as zero.
-                                        If Round(Form_kardaks_kalaa1.t_m, 2) <> 0 And Round(Form_kardaks_kalaa1.m_v_m, 2) <> 0 And Form_kardaks_kalaa1.m_k_m <> 0 Then
+                                        If Round(Form_kardaks_kalaa1.t_m, 2) <> 0 Then
                                             Dim cmd1 = New SqlCommand
                                             cmd1.Connection = Form_voroda.con
                                             code_kol_g = Val(dt_kala1.Rows(i)(0).ToString)
@@ -139,33 +137,39 @@ Partial Public Class Form_mojode_aval_dorea_r1
                                         n1 = n1 + 1
                                     Next
 
-                                    If dt_mojodeaz.Rows.Count > 0 Then
-                                        ' The two copies are not in one transaction. If the second
-                                        ' one fails, the first copy's rows stay, and the empty
-                                        ' Catch hides the error.
-                                        Using copy As New SqlClient.SqlBulkCopy(Form_voroda.con)
-                                            copy.BulkCopyTimeout = 600
-                                            copy.DestinationTableName = "mojode_aval_dore"
-                                            copy.BatchSize = 1000
-                                            copy.WriteToServer(dt_mojodeaz)
-                                        End Using
-                                    End If
+                                    ' The two copies run in one transaction, so either both
+                                    ' tables receive the rows or neither does.
+                                    Dim tran As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                    Try
+                                        If dt_mojodeaz.Rows.Count > 0 Then
+                                            Using copy As New SqlClient.SqlBulkCopy(Form_voroda.con, SqlClient.SqlBulkCopyOptions.Default, tran)
+                                                copy.BulkCopyTimeout = 600
+                                                copy.DestinationTableName = "mojode_aval_dore"
+                                                copy.BatchSize = 1000
+                                                copy.WriteToServer(dt_mojodeaz)
+                                            End Using
+                                        End If
 
-                                    If dt_mojodea_2.Rows.Count > 0 Then
-                                        Using copy As New SqlClient.SqlBulkCopy(Form_voroda.con)
-                                            copy.BulkCopyTimeout = 600
-                                            copy.DestinationTableName = "kardaks"
-                                            copy.BatchSize = 1000
-                                            copy.WriteToServer(dt_mojodea_2)
-                                        End Using
-                                    End If
+                                        If dt_mojodea_2.Rows.Count > 0 Then
+                                            Using copy As New SqlClient.SqlBulkCopy(Form_voroda.con, SqlClient.SqlBulkCopyOptions.Default, tran)
+                                                copy.BulkCopyTimeout = 600
+                                                copy.DestinationTableName = "kardaks"
+                                                copy.BatchSize = 1000
+                                                copy.WriteToServer(dt_mojodea_2)
+                                            End Using
+                                        End If
+                                        tran.Commit()
+                                    Catch
+                                        tran.Rollback()
+                                        Throw
+                                    End Try
 
                                     Form_kardaks_kalaa1.new1()
                                 End If
                             End If
                         End If
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     End Try
 
                     ' These calls run whether the restore succeeded or failed.
