@@ -167,6 +167,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
         Dim Len_Renamed As Byte, Sal As Byte
         If Number = 0 Then
             Adad = "صفر"
+            Exit Function
         End If
         ReDim HNumber(4)
         ' Str adds a leading space to positive numbers, which Trim removes before the length is
@@ -292,6 +293,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
     Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs) Handles TextBox5.TextChanged
         ' Setting Text raises TextChanged again, but the second pass produces the same text, so
         ' the loop ends. Up to two decimals are kept.
+        If TextBox5.Text.EndsWith(".") OrElse TextBox5.Text Like "*.*0" Then Exit Sub
         TextBox5.Text = Format(Val(Replace(TextBox5.Text, ",", "")), "###,###,###,###,###,#.##")
         ' Reassigning Text moves the caret, so it is put back at the end.
         TextBox5.SelectionStart = Len(TextBox5.Text)
