@@ -555,11 +555,11 @@ Public Class Form_moro_anbarmval
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         If DataGridView1.RowCount < 1 Then Exit Sub
 
+        Dim ci As CultureInfo = Thread.CurrentThread.CurrentCulture
         Try
-            Dim ci As CultureInfo = Thread.CurrentThread.CurrentCulture
             ' Excel COM calls are made under en-US because Excel Interop can reject calls made
-            ' under some other thread cultures. The original culture is restored only on the
-            ' success path.
+            ' under some other thread cultures. The original culture is restored when the
+            ' export ends.
             Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
             Dim exc As New Microsoft.Office.Interop.Excel.ApplicationClass
             ' UserControl = True leaves the Excel instance to the user after the method ends.
@@ -599,6 +599,9 @@ Public Class Form_moro_anbarmval
             exc.Visible = True
             Thread.CurrentThread.CurrentCulture = ci
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            Thread.CurrentThread.CurrentCulture = ci
         End Try
     End Sub
 
