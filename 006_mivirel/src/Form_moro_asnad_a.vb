@@ -261,7 +261,8 @@ Public Class Form_moro_asnad_a
         da.SelectCommand.CommandText = " SELECT sanad1.code_s, sanad1.date, sanad1.sabt, sanad1.sabt_gati, sanad1.sharh, SUM(sanad2.mablag_bad) AS Expr2," _
                                       & "SUM(sanad2.mablag_bas) AS Expr3, sanad1.taraz, COUNT(sanad2.r) AS Expr1, sanad1.salmali FROM sanad1 INNER JOIN dbo.sanad2 ON" _
                                       & " dbo.sanad1.salmali = dbo.sanad2.salmali and   sanad1.salmali='" & codesalmali & "' AND sanad1.code_s = sanad2.code_s" _
-                                      & " GROUP BY  sanad1.code_s, sanad1.date, sanad1.sabt, sanad1.sabt_gati, sanad1.taraz, sanad1.sharh, sanad1.salmali  "
+                                      & " GROUP BY  sanad1.code_s, sanad1.date, sanad1.sabt, sanad1.sabt_gati, sanad1.taraz, sanad1.sharh, sanad1.salmali  " _
+                                      & " order by sanad1.code_s "
         da.SelectCommand.CommandType = CommandType.Text
 
         da.Fill(ds, "anbar")
@@ -754,7 +755,7 @@ Public Class Form_moro_asnad_a
                     cmd.CommandType = CommandType.Text
                     cmd.Parameters.AddWithValue("@bad", Val(DataGridView1.Rows(i).Cells(4).Value.ToString))
                     cmd.Parameters.AddWithValue("@bas", Val(DataGridView1.Rows(i).Cells(5).Value.ToString))
-                    cmd.Parameters.AddWithValue("@ekhtlaf", Val(DataGridView1.Rows(i).Cells(4).Value.ToString) - Val(DataGridView1.Rows(i).Cells(5).Value.ToString))
+                    cmd.Parameters.AddWithValue("@ekhtlaf", Val(DataGridView1.Rows(i).Cells(6).Value.ToString))
 
                     cmd.ExecuteNonQuery()
 
@@ -811,7 +812,7 @@ Public Class Form_moro_asnad_a
                     cmd.CommandType = CommandType.Text
                     cmd.Parameters.AddWithValue("@bad", Val(DataGridView1.Rows(i).Cells(4).Value.ToString))
                     cmd.Parameters.AddWithValue("@bas", Val(DataGridView1.Rows(i).Cells(5).Value.ToString))
-                    cmd.Parameters.AddWithValue("@ekhtlaf", Val(DataGridView1.Rows(i).Cells(4).Value.ToString) - Val(DataGridView1.Rows(i).Cells(5).Value.ToString))
+                    cmd.Parameters.AddWithValue("@ekhtlaf", Val(DataGridView1.Rows(i).Cells(6).Value.ToString))
 
                     cmd.ExecuteNonQuery()
 
