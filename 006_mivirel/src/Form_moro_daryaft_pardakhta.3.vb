@@ -79,6 +79,9 @@ Partial Public Class Form_moro_daryaft_pardakhta
         ' ShowDialog blocks until the report window is closed.
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt2
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt2.Close()
+        rpt2.Dispose()
     End Sub
     Private Sub print_p()
 
