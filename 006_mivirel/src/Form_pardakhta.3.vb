@@ -80,7 +80,7 @@ Partial Public Class Form_pardakhta
 
             ' falag '1' marks a voucher already open elsewhere. Any other value, including null,
             ' lets this form load it and take the lock.
-            If Trim(Ds_fact3.Tables("sanad_f").Rows(0).Item(0).ToString()) <> "1" Then
+            If claim_lock(TextBox1.Text) Then
 
                 factor_forosh1_show()
                 db1_show()
@@ -90,7 +90,7 @@ Partial Public Class Form_pardakhta
 
                 cmd4.Connection = Form_voroda.con
 
-                ' The lock is set only after the three show routines have loaded the voucher.
+                ' The lock, already taken above, is set again after the three show routines have loaded the voucher.
                 cmd4.CommandText = " update pardakht1 set falag='1' where code_p=@code_p and salmali=@salmali"
                 cmd4.CommandType = CommandType.Text
                 cmd4.Parameters.AddWithValue("@code_p", TextBox1.Text)
@@ -292,9 +292,10 @@ Partial Public Class Form_pardakhta
     Private Sub DataGridView2_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DataGridView2.CellBeginEdit
 
 
+        sh_chek = 0
         Try
-            ' A null cell throws here. The catch leaves the values from the previous edit in
-            ' place.
+            ' A null cell throws here. The catch then leaves sh_chek at 0 and code_b from the
+            ' previous edit.
             sh_chek = CDec(DataGridView2.CurrentRow.Cells(4).Value.ToString())
 
             ' Mid drops the first three characters of the account code: "xyz0042" gives 42.
@@ -365,6 +366,16 @@ Partial Public Class Form_pardakhta
         Return test
     End Function
 
+
+    Private Function claim_lock(ByVal code_p As String) As Boolean
+        Dim cmd As New SqlCommand
+        cmd.Connection = Form_voroda.con
+        cmd.CommandText = " update pardakht1 set falag='1' where code_p=@code_p and salmali=@salmali and (falag<>'1' or falag is null)"
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code_p", code_p)
+        cmd.Parameters.AddWithValue("@salmali", codesalmali)
+        Return cmd.ExecuteNonQuery() > 0
+    End Function
 
     ''' <summary>
     ''' Returns the smallest unused cheque number (vazeat 0 or null) for the row's bank. Any error
