@@ -309,6 +309,11 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' As in data_show1, a NULL max (nothing in range) becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
+            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
+                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
+            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
+                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+            End If
             ' Same single-cursor scan, which relies on the code_h list staying ordered ascending.
             For rez As Integer = ff To maxs
 
@@ -471,6 +476,11 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
+            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
+                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
+            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
+                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+            End If
             For rez As Integer = ff To maxs
 
                 If rez = Val(ds.Tables("anbar2").Rows(forosh).Item(0).ToString) Then
@@ -634,6 +644,11 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
+            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
+                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
+            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
+                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+            End If
             ' Single-cursor scan, which relies on the code_h list being sorted ascending.
             For rez As Integer = ff To maxs
 
