@@ -183,7 +183,7 @@ Partial Public Class Form_gozaresh_factora
                         If (Val(Mid(Trim(TextBox24.Text), 1, 3)) - Val(Mid(Trim(TextBox28.Text), 1, 3))) = 1 Then
                             s6 = " and (( {factor_forosh.code1}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_forosh.code2} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_forosh.code1}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_forosh.code2} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                         Else
-                            s6 = " and (( {factor_forosh.code1}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_forosh.code2} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_forosh.code1}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_forosh. code2} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_forosh.code1} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
+                            s6 = " and (( {factor_forosh.code1}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_forosh.code2} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_forosh.code1}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_forosh.code2} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_forosh.code1} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
                         End If
                     End If
                 Else
@@ -249,13 +249,13 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox28.Text) <> "" And Trim(TextBox24.Text) <> "" Then
-                    If Mid(Trim(TextBox24.Text), 1, 2) = Mid(Trim(TextBox28.Text), 1, 2) Then
+                    If Mid(Trim(TextBox24.Text), 1, 3) = Mid(Trim(TextBox28.Text), 1, 3) Then
                         s6 = " and (( {factor_b_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") and ( {factor_b_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_b_kharid.code_m} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                     Else
                         If (Val(Mid(Trim(TextBox24.Text), 1, 3)) - Val(Mid(Trim(TextBox28.Text), 1, 3))) = 1 Then
                             s6 = " and (( {factor_b_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_b_kharid.code_m} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                         Else
-                            s6 = " and (( {factor_b_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_b_kharid. code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_b_kharid.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
+                            s6 = " and (( {factor_b_kharid.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_kharid.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_kharid.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_b_kharid.code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_b_kharid.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
                         End If
                     End If
                 Else
@@ -320,13 +320,13 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox28.Text) <> "" And Trim(TextBox24.Text) <> "" Then
-                    If Mid(Trim(TextBox24.Text), 1, 2) = Mid(Trim(TextBox28.Text), 1, 2) Then
+                    If Mid(Trim(TextBox24.Text), 1, 3) = Mid(Trim(TextBox28.Text), 1, 3) Then
                         s6 = " and (( {factor_b_forosh.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_forosh.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") and ( {factor_b_forosh.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_b_forosh.code_m} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                     Else
                         If (Val(Mid(Trim(TextBox24.Text), 1, 3)) - Val(Mid(Trim(TextBox28.Text), 1, 3))) = 1 Then
                             s6 = " and (( {factor_b_forosh.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_forosh.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_forosh.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and   {factor_b_forosh.code_m} <=" & Val(Mid(Trim(TextBox24.Text), 4)) & ") ) "
                         Else
-                            s6 = " and (( {factor_b_forosh.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_forosh.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_forosh.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_b_forosh. code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_b_forosh.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
+                            s6 = " and (( {factor_b_forosh.code_k}= " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) & " and {factor_b_forosh.code_m} >= " & Val(Mid((Trim(TextBox28.Text)), 4)) & ") or ( {factor_b_forosh.code_k}  =  " & Val(Mid(Trim(TextBox24.Text), 1, 3)) & " and  {factor_b_forosh.code_m} <= " & Val(Mid(Trim(TextBox24.Text), 4)) & ")  or({factor_b_forosh.code_k} in " & Val(Mid((Trim(TextBox28.Text)), 1, 3)) + 1 & " to " & Val(Mid(Trim(TextBox24.Text), 1, 3)) - 1 & ")) "
                         End If
                     End If
                 Else
