@@ -133,9 +133,9 @@ Public Class Form_entakhab_f_kharid_a
                     Else
                         cmd.Parameters.AddWithValue("@code_f_b", Form_factor_b_kharid_A.TextBox1.Text)
                     End If
-                    ' Numbers continue after the lines that survived the delete: with 3 remaining
-                    ' and 4 copied, r runs from 4 to 7.
-                    cmd.Parameters.AddWithValue("@r", ds_f1.Tables("code_f_b").Rows.Count + i + 1)
+                    ' Numbers continue after the highest line number that survived the delete:
+                    ' with 3 as the highest and 4 copied, r runs from 4 to 7.
+                    cmd.Parameters.AddWithValue("@r", CInt(Val(ds_f1.Tables("code_f_b").Compute("Max(r)", "").ToString)) + i + 1)
                     ' Source columns are read by position from SELECT *, so positions 1, 3, 4, 5,
                     ' 7, 9, 10, 11 and 12 must stay code_f, code_k, code_a, name_a, mablag_v,
                     ' name_k, vahad, code_k_g and code_k_k.
