@@ -263,10 +263,13 @@ Public Class Form_darj_factor_a
                             dataad.SelectCommand.CommandType = CommandType.Text
                             dataad.Fill(datast, "anbar")
                             If datast.Tables("anbar").Rows.Count > 0 Then
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 For i = datast.Tables("anbar").Rows.Count - 1 To 0 Step -1
 
                                     Dim com As New SqlCommand
                                     com.Connection = Form_voroda.con
+                                    com.Transaction = tr
                                     com.Parameters.AddWithValue("@new", CStr(Val(Trim(datast.Tables("anbar").Rows(i).Item(0).ToString)) + Val(TextBox3.Text)))
                                     com.Parameters.AddWithValue("@old", Trim(datast.Tables("anbar").Rows(i).Item(0).ToString))
                                     com.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
@@ -288,6 +291,11 @@ Public Class Form_darj_factor_a
                                     com.ExecuteNonQuery()
 
                                 Next
+                                tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                             End If
                         End If
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem3" Then
@@ -312,10 +320,13 @@ Public Class Form_darj_factor_a
                             dataad.SelectCommand.CommandType = CommandType.Text
                             dataad.Fill(datast, "anbar")
                             If datast.Tables("anbar").Rows.Count > 0 Then
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 For i = datast.Tables("anbar").Rows.Count - 1 To 0 Step -1
 
                                     Dim com As New SqlCommand
                                     com.Connection = Form_voroda.con
+                                    com.Transaction = tr
                                     com.Parameters.AddWithValue("@new", CStr(Val(Trim(datast.Tables("anbar").Rows(i).Item(0).ToString)) + Val(TextBox3.Text)))
                                     com.Parameters.AddWithValue("@old", Trim(datast.Tables("anbar").Rows(i).Item(0).ToString))
                                     com.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
@@ -345,6 +356,11 @@ Public Class Form_darj_factor_a
                                     com.ExecuteNonQuery()
 
                                 Next
+                                tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                             End If
                         End If
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem4" Then
@@ -369,10 +385,13 @@ Public Class Form_darj_factor_a
                             dataad.SelectCommand.CommandType = CommandType.Text
                             dataad.Fill(datast, "anbar")
                             If datast.Tables("anbar").Rows.Count > 0 Then
+                                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                                Try
                                 For i = datast.Tables("anbar").Rows.Count - 1 To 0 Step -1
 
                                     Dim com As New SqlCommand
                                     com.Connection = Form_voroda.con
+                                    com.Transaction = tr
                                     com.Parameters.AddWithValue("@new", CStr(Val(Trim(datast.Tables("anbar").Rows(i).Item(0).ToString)) + Val(TextBox3.Text)))
                                     com.Parameters.AddWithValue("@old", Trim(datast.Tables("anbar").Rows(i).Item(0).ToString))
                                     com.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
@@ -394,6 +413,11 @@ Public Class Form_darj_factor_a
                                     com.ExecuteNonQuery()
 
                                 Next
+                                tr.Commit()
+                                Catch
+                                    tr.Rollback()
+                                    Throw
+                                End Try
                             End If
                         End If
                         ' Shown after any confirmed run that stayed within six digits, including
