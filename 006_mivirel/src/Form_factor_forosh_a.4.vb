@@ -263,6 +263,10 @@ Partial Public Class Form_factor_forosh_a
             Pmsgbox.ShowMessage(1, "مبلغ جمع کل از 12 رقم بیشتر می باشد ", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(8).Value = 0
+            ' CellValueChanged has saved the zeroed line and summed TextBox4 again; the discount
+            ' and the header follow the new total.
+            TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
+            sabt1()
             j = DataGridView1.CurrentCell.RowIndex
 
             k = DataGridView1.CurrentCell.ColumnIndex
