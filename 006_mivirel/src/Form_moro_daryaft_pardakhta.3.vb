@@ -155,6 +155,9 @@ Partial Public Class Form_moro_daryaft_pardakhta
         rpt2.RecordSelectionFormula = "{moro_pardakht.salmali}=" + codesalmali + "" + s1 + s2 + s3 + s4 + s6 + s7 + s8 + s9 + s10 + s5
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt2
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt2.Close()
+        rpt2.Dispose()
     End Sub
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
 
