@@ -310,8 +310,9 @@ Partial Public Class Form_pardakhta
 
     Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.TextChanged
         ' Commas are removed, the number is re-read and grouped again, so typing 1234567 shows
-        ' "1,234,567". With this pattern a value of 0 shows as an empty box, and decimals are
-        ' rounded away, so 12.5 shows "13".
+        ' "1,234,567". With this pattern a value of 0 shows as an empty box. The box is left as
+        ' typed while it holds a ".", so the digits after it are not run into the whole part.
+        If InStr(Me.TextBox12.Text, ".") > 0 Then Exit Sub
         TextBox12.Text = Format(Val(Replace(Me.TextBox12.Text, ",", "")), "###,###,###,###,###,###")
         ' Replacing Text moves the caret back to the start; putting it at the end lets typing
         ' carry on.
