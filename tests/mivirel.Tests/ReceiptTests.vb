@@ -1,0 +1,51 @@
+Imports System.Reflection
+Imports mivirel
+
+' The receipt window (Form_daryaft_a): a new receipt typed in as its user does.
+Public Class ReceiptTests
+    Shared Sub New()
+        Bin.Hook()
+    End Sub
+
+    ''' <summary>Types text into a box key by key: its key filter (KeyPress) first, then the character at the caret.</summary>
+    Private Shared Sub Type(box As TextBox, text As String)
+        For Each ch As Char In text
+            Dim e As New KeyPressEventArgs(ch)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e})
+            If Not e.Handled AndAlso e.KeyChar <> ChrW(0) Then
+                box.SelectionStart = box.TextLength
+                box.SelectionLength = 0
+                box.SelectedText = CStr(e.KeyChar)
+            End If
+            Application.DoEvents()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ACashAmountTypedWithADecimalPointIsSavedAsTyped()
+        Records.Base()
+        For Each t In {"daryaft1", "daryaft2"}
+            Sql("delete from " & t & " where salmali=@p0", CInt(Year))
+        Next
+        Dim shown As String = Nothing
+        Dim msg = Answer()
+        Try
+            Dim f = DefaultForm("Form_daryaft_a")
+            Display(f)
+            Try
+                ' A new receipt: 1500.0 in cash (the box's key filter lets the point through), a
+                ' description, then Enter, which saves the receipt's header.
+                Type(CType(Member(f, "TextBox12"), TextBox), "1500.0")
+                shown = Txt(f, "TextBox12")
+                Type(CType(Member(f, "TextBox13"), TextBox), "نقد")
+                Press(Member(f, "TextBox13"), Keys.Enter)
+            Finally
+                f.Close()
+            End Try
+        Finally
+            msg.Stop()
+        End Try
+        Assert.Equal(1500.0, Val(Replace(shown, ",", "")))
+        Assert.Equal(1500, CInt(Sql("select vaghe_nagde from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
+    End Sub
+End Class
