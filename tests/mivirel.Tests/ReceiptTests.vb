@@ -48,4 +48,31 @@ Public Class ReceiptTests
         Assert.Equal(1500.0, Val(Replace(shown, ",", "")))
         Assert.Equal(1500, CInt(Sql("select vaghe_nagde from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
     End Sub
+
+    <Fact>
+    Public Sub TypingAReceiptNumberMakesNoReceiptForItsFirstDigits()
+        Records.Base()
+        For Each t In {"daryaft1", "daryaft2"}
+            Sql("delete from " & t & " where salmali=@p0", CInt(Year))
+        Next
+        Dim msg = Answer()
+        Try
+            Dim f = DefaultForm("Form_daryaft_a")
+            Display(f)
+            Try
+                ' The number 12 typed into the number box, each key pressed and released, then Enter.
+                Dim box = CType(Member(f, "TextBox1"), TextBox)
+                For Each key In {Keys.D1, Keys.D2}
+                    Type(box, ChrW(AscW("0"c) + (key - Keys.D0)))
+                    GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(key)})
+                Next
+                Press(box, Keys.Enter)
+            Finally
+                f.Close()
+            End Try
+        Finally
+            msg.Stop()
+        End Try
+        Assert.Equal(0, CInt(Sql("select count(*) from daryaft1 where salmali=@p0 and code_d=1", CInt(Year))))
+    End Sub
 End Class
