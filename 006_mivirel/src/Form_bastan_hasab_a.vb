@@ -192,10 +192,10 @@ Partial Public Class Form_bastan_hasab_a
         Try
 
 
-            ' Each cell goes through Val and is added to a Long, so fractional amounts are rounded
-            ' into the totals.
-            Dim sum_bad As Long = 0
-            Dim sum_bas As Long = 0
+            ' Each cell goes through Val and is added to a Decimal, so fractional amounts are
+            ' carried into the totals.
+            Dim sum_bad As Decimal = 0
+            Dim sum_bas As Decimal = 0
             If DataGridView1.Rows.Count > 0 Then
                 For i As Long = 0 To DataGridView1.Rows.Count - 1
                     sum_bad = sum_bad + Val(DataGridView1.Rows(i).Cells(2).Value.ToString)
