@@ -23,21 +23,21 @@ Partial Public Class Form_gozarsh_amval
         If Trim(t1.Text) <> "" And Trim(t5.Text) <> "" And Trim(t3.Text) <> "" And Trim(t7.Text) <> "" Then
             If Trim(t1.Text) = Trim(t3.Text) Then
                 ' With one general code, both sub-code bounds apply to it, e.g. 12 from 3 to 8.
-                s1 = " and (( {daftar_amval.code_g_k}= " & Trim(t1.Text) & " and {daftar_amval.code_m_k} >= " & Trim(t5.Text) & ") and ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Trim(t7.Text) & " )  ) "
+                s1 = " and (( {daftar_amval.code_g_k}= " & Val(Trim(t1.Text)) & " and {daftar_amval.code_m_k} >= " & Val(Trim(t5.Text)) & ") and ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Val(Trim(t7.Text)) & " )  ) "
 
             ElseIf Val(t3.Text) - Val(t1.Text) = 1 Then
                 ' For adjacent general codes, e.g. 12/5 to 13/2, this keeps 12 from sub-code 5 up
                 ' and 13 up to sub-code 2.
-                s1 = " and (( {daftar_amval.code_g_k}= " & Trim(t1.Text) & " and {daftar_amval.code_m_k} >= " & Trim(t5.Text) & ") or ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Trim(t7.Text) & ") ) "
+                s1 = " and (( {daftar_amval.code_g_k}= " & Val(Trim(t1.Text)) & " and {daftar_amval.code_m_k} >= " & Val(Trim(t5.Text)) & ") or ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Val(Trim(t7.Text)) & ") ) "
             Else
                 ' General codes strictly between the two ends are taken whole, e.g. 10/4 to 13/2
                 ' also includes all of 11 and 12.
-                s1 = " and (( {daftar_amval.code_g_k}= " & Trim(t1.Text) & " and {daftar_amval.code_m_k} >= " & Trim(t5.Text) & ") or ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Trim(t7.Text) & ")  or({daftar_amval.code_g_k} in " & Val(Trim(t1.Text)) + 1 & " to " & Val(Trim(t3.Text)) - 1 & ")) "
+                s1 = " and (( {daftar_amval.code_g_k}= " & Val(Trim(t1.Text)) & " and {daftar_amval.code_m_k} >= " & Val(Trim(t5.Text)) & ") or ( {daftar_amval.code_g_k}  =  " & Val(Trim(t3.Text)) & " and  {daftar_amval.code_m_k} <= " & Val(Trim(t7.Text)) & ")  or({daftar_amval.code_g_k} in " & Val(Trim(t1.Text)) + 1 & " to " & Val(Trim(t3.Text)) - 1 & ")) "
 
             End If
         ElseIf Trim(t1.Text) <> "" And Trim(t3.Text) <> "" Then
             ' Without both sub-codes the whole general-code range is used.
-            s1 = " and ({daftar_amval.code_g_k} in " & Trim(t1.Text) & " to  " & Trim(t3.Text) & ")"
+            s1 = " and ({daftar_amval.code_g_k} in " & Val(Trim(t1.Text)) & " to  " & Val(Trim(t3.Text)) & ")"
         Else
             s1 = ""
         End If
@@ -74,17 +74,17 @@ Partial Public Class Form_gozarsh_amval
             s5 = ""
         End If
         If Trim(t21.Text) <> "" And Trim(t22.Text) <> "" Then
-            s6 = " and {daftar_amval.code_g} in " & Trim(t21.Text) & " to  " & Trim(t22.Text) & ""
+            s6 = " and {daftar_amval.code_g} in " & Val(Trim(t21.Text)) & " to  " & Val(Trim(t22.Text)) & ""
         Else
             s6 = ""
         End If
         If Trim(t23.Text) <> "" And Trim(t24.Text) <> "" Then
-            s7 = " and {daftar_amval.code_h} in " & Trim(t23.Text) & " to  " & Trim(t24.Text) & "  and {daftar_amval.mojode}<> 5 and {daftar_amval.mojode}<> 4 "
+            s7 = " and {daftar_amval.code_h} in " & Val(Trim(t23.Text)) & " to  " & Val(Trim(t24.Text)) & "  and {daftar_amval.mojode}<> 5 and {daftar_amval.mojode}<> 4 "
         Else
             s7 = ""
         End If
         If Trim(t25.Text) <> "" And Trim(t26.Text) <> "" Then
-            s8 = " and {daftar_amval.sh_amval} in " & Trim(t25.Text) & " to  " & Trim(t26.Text) & " "
+            s8 = " and {daftar_amval.sh_amval} in " & Val(Trim(t25.Text)) & " to  " & Val(Trim(t26.Text)) & " "
         Else
             s8 = ""
         End If
@@ -99,7 +99,7 @@ Partial Public Class Form_gozarsh_amval
         End If
 
         If Trim(TextBox1.Text) <> "" And Trim(TextBox2.Text) <> "" Then
-            s12 = " and {daftar_amval.code_h} in " & Trim(TextBox1.Text) & " to  " & Trim(TextBox2.Text) & "  and ({daftar_amval.mojode}=5 or  {daftar_amval.mojode}=4) "
+            s12 = " and {daftar_amval.code_h} in " & Val(Trim(TextBox1.Text)) & " to  " & Val(Trim(TextBox2.Text)) & "  and ({daftar_amval.mojode}=5 or  {daftar_amval.mojode}=4) "
         Else
             s12 = ""
         End If
