@@ -148,6 +148,9 @@ Partial Public Class Form_gozarsh_amval
         r.RecordSelectionFormula = "    {daftar_amval.noe}='b' " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & s10
         Form_gozaresh.CrystalReportViewer1.ReportSource = r
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        r.Close()
+        r.Dispose()
 
 
     End Sub
