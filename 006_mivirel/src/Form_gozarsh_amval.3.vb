@@ -192,6 +192,9 @@ Partial Public Class Form_gozarsh_amval
         rpt.RecordSelectionFormula = "   {daftar_amval.noe}='b' " & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s11 & s12 & s13 & s_mali_sh
         Form_gozaresh.CrystalReportViewer1.ReportSource = rpt
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rpt.Close()
+        rpt.Dispose()
 
     End Sub
 End Class
