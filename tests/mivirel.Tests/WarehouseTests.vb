@@ -587,4 +587,40 @@ Public Class WarehouseTests
         Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_a2='92' and name_a1=@p1 and name_a2=@p2", CInt(Year), "انبار مرکزی", "انبار فرعی")), String.Join(" / ", seen))
         Assert.Equal(3, CInt(Sql("select tadad from entegal_anbar where salmali=@p0 and code=1 and code_k=11", CInt(Year))))
     End Sub
+    <Fact>
+    Public Sub UnitsAssetOpeningBalanceLineDoesNotKeepAnAssetNumberAlreadyUsed()
+        Records.Base()
+        Sql("delete from mojode_aval_dore_amval_vahedha")
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_mojode_aval_dore_amval_vahedha)(Sub() Item(Main, "موجودیاولدورهاموالواحدهاToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/01")
+                    SetText(f, "TextBox3", "1402/01/05")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 3, 9001)
+                    Cell(Grid(f), 0, 4, 1)
+                    Cell(Grid(f), 0, 6, 1)
+                    Cell(Grid(f), 0, 9, 1)
+                    Cell(Grid(f), 0, 10, 650000)
+                    ' A second desk typed under the first desk's asset number.
+                    Cell(Grid(f), 1, 1, "21")
+                    Cell(Grid(f), 1, 3, 9001)
+                    Cell(Grid(f), 1, 4, 1)
+                    Cell(Grid(f), 1, 6, 1)
+                    Cell(Grid(f), 1, 9, 1)
+                    Cell(Grid(f), 1, 10, 300000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Contains(seen, Function(x) x.Contains("شماره اموال تکراری می باشد"))
+        ' Asset 9001 stays the first desk's alone.
+        Assert.Equal(1, CInt(Sql("select count(*) from mojode_aval_dore_amval_vahedha where code=1 and sh_amval=9001")))
+        Assert.Equal(650000, CInt(Sql("select mablag_k from mojode_aval_dore_amval_vahedha where code=1 and sh_amval=9001")))
+    End Sub
 End Class
