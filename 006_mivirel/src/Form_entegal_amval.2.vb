@@ -66,11 +66,11 @@ Partial Public Class Form_entegal_amval
                     If Not IsDBNull(b_ds.Tables("min").Rows(0)(0)) Then
 
 
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(b_ds.Tables("max").Rows(0)(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(b_ds.Tables("min").Rows(0)(0)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(b_ds.Tables("max").Rows(0)(0)) Then
+                            If MiladiDate(TextBox2.Text) <= MiladiDate(b_ds.Tables("min").Rows(0)(0)) Then
                                 ' Form_main.data1 is compared as the current date. A later date is
                                 ' accepted only if the user answers Yes.
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                                If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
                                         Me.ActiveControl = TextBox6
                                         bol = True
@@ -95,8 +95,8 @@ Partial Public Class Form_entegal_amval
                         End If
 
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(b_ds.Tables("max").Rows(0)(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(b_ds.Tables("max").Rows(0)(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
                                     bol = True
                                 End If
@@ -117,9 +117,9 @@ Partial Public Class Form_entegal_amval
 
                     If Not IsDBNull(b_ds.Tables("min").Rows(0)(0)) Then
 
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(b_ds.Tables("min").Rows(0)(0)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(b_ds.Tables("min").Rows(0)(0)) Then
 
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
 
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
                                     bol = True
@@ -139,7 +139,7 @@ Partial Public Class Form_entegal_amval
 
 
 
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.Yes Then
                                 bol = True
                             End If
@@ -216,6 +216,12 @@ Partial Public Class Form_entegal_amval
 
 
     End Sub
+
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
 
     Private Sub insert()
         Dim cmd As New SqlCommand
