@@ -6,6 +6,12 @@ Partial Public Class Form_SoratjalaseTahvil
 
     Dim s As String
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     Private Function data() As Boolean
         Dim a As Boolean
         Dim tarikh2 As Integer
@@ -57,9 +63,9 @@ Partial Public Class Form_SoratjalaseTahvil
             If Not IsDBNull(ds1.Tables("max").Rows(0).Item(0)) Then
                 If Not IsDBNull(ds1.Tables("min").Rows(0).Item(0)) Then
                     ' Equal dates are allowed on both sides, so several records may share a day.
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds1.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds1.Tables("min").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(ds1.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(ds1.Tables("min").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 ' A future date is accepted only on Yes. On No, a stays False and
                                 ' the Enter handler sends focus back to TextBox2.
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
@@ -80,8 +86,8 @@ Partial Public Class Form_SoratjalaseTahvil
                         a = True
                     End If
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds1.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(ds1.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 a = True
                             End If
@@ -95,8 +101,8 @@ Partial Public Class Form_SoratjalaseTahvil
                 End If
             Else
                 If Not IsDBNull(ds1.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds1.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) <= MiladiDate(ds1.Tables("min").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 a = True
                             End If
@@ -108,7 +114,7 @@ Partial Public Class Form_SoratjalaseTahvil
                         a = True
                     End If
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                         If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                             a = True
                         End If
