@@ -464,8 +464,8 @@ Public Class Form_moro_anbarAmval1
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         ' Nothing is exported when no rows pass the current filter.
         If DataGridView1.RowCount < 1 Then Exit Sub
+        Dim oldCI As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         Try
-            Dim oldCI As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
             ' Excel interop calls are made under en-US so that the running culture does not reach
             ' Excel through the automation calls.
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
@@ -504,7 +504,9 @@ Public Class Form_moro_anbarAmval1
             oSheet = Nothing
             oXL.Visible = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
         End Try
     End Sub
 End Class
