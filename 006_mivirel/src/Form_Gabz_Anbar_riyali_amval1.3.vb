@@ -69,7 +69,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
             TEMP = "0" + TEMP
         Next
         ' F is the number of three-digit groups, rounded up: 7 digits gives Int(2.33 + 0.99) = 3.
-        F = Int(L / 3 + 0.99)
+        F = Math.Min(4, Int(L / 3 + 0.99))
         For I = 1 To F
             ' Only the four groups above the units are read. Characters 1-3 go to Temp5(1)
             ' (trillions) and so on down to characters 10-12 in Temp5(4) (thousands). The last
