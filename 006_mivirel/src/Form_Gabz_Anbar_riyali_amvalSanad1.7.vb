@@ -125,7 +125,7 @@ Partial Public Class Form_Gabz_Anbar_riyali_amvalSanad1
 
         ' Reads Int(L/3 + 0.99) three-digit groups from the right of the padded string, which is L
         ' rounded up to whole groups. L = 7 gives 3 groups, and L = 9 also gives 3.
-        For i = 1 To Int(L / 3 + 0.99)
+        For i = 1 To Math.Min(4, Int(L / 3 + 0.99))
             n(4 - i + 1) = Val(Mid(n1, 3 * (4 - i) + 1, 3))
         Next
 
