@@ -28,8 +28,8 @@ Partial Public Class Form_gozaresh_Anbardaria
 
         ' The voucher number filter applies only when both ends are filled in. Otherwise it is
         ' dropped completely.
-        If Trim(Me.t1.Text) <> "" And Trim(Me.t3.Text) <> "" Then
-            s1 = " and {havala_masraf_dakhali1.code_h} in " & Val(Me.t1.Text) & " to " & Val(Me.t3.Text) & ""
+        If Trim(Me.t5.Text) <> "" And Trim(Me.t6.Text) <> "" Then
+            s1 = " and {havala_masraf_dakhali1.code_h} in " & Val(Me.t5.Text) & " to " & Val(Me.t6.Text) & ""
         Else
             s1 = ""
         End If
@@ -41,7 +41,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             s2 = ""
         End If
         If Trim(Me.TextBox10.Text) <> "" And Trim(Me.TextBox8.Text) <> "" Then
-            s3 = " and {havala_masraf_dakhali1.sanad} in " & Trim(Me.TextBox10.Text) & " to " & Val(Me.TextBox8.Text) & ""
+            s3 = " and {havala_masraf_dakhali1.sanad} in " & Val(Me.TextBox10.Text) & " to " & Val(Me.TextBox8.Text) & ""
         Else
             s3 = ""
         End If
@@ -74,7 +74,7 @@ Partial Public Class Form_gozaresh_Anbardaria
 
 
         If Trim(Me.t1.Text) <> "" And Trim(Me.t3.Text) <> "" Then
-            s5 = " and {havala_masraf_dakhali2.code_a} in " & Trim(Me.t1.Text) & " to " & Val(Me.t3.Text) & ""
+            s5 = " and {havala_masraf_dakhali2.code_a} in " & Val(Me.t1.Text) & " to " & Val(Me.t3.Text) & ""
         Else
             s5 = ""
         End If
@@ -122,7 +122,7 @@ Partial Public Class Form_gozaresh_Anbardaria
 
             Dim r As New Havale_masraf_kh
             seting(r, "", "", "", "")
-            r.SetParameterValue("ha_as", Trim(Me.t1.Text))
+            r.SetParameterValue("ha_as", Trim(Me.t5.Text))
             r.SetParameterValue("ha_ta", Trim(Me.t6.Text))
             r.SetParameterValue("date_as", Trim(Me.t7.Text))
             r.SetParameterValue("date_ta", Trim(Me.t8.Text))
@@ -144,7 +144,7 @@ Partial Public Class Form_gozaresh_Anbardaria
 
                 Dim r As New Havale_masraf_tafz
                 seting(r, "", "", "", "")
-                r.SetParameterValue("ha_as", Trim(Me.t1.Text))
+                r.SetParameterValue("ha_as", Trim(Me.t5.Text))
                 r.SetParameterValue("ha_ta", Trim(Me.t6.Text))
                 r.SetParameterValue("date_as", Trim(Me.t7.Text))
                 r.SetParameterValue("date_ta", Trim(Me.t8.Text))
