@@ -3,7 +3,7 @@ Partial Public Class Form_gozaresh_Anbardaria
 
     Private Sub print_gabze_a_m()
         ''''''''''''''''''''''''''''''hesab a
-        If Trim(t1.Text) <> "" And Trim(t3.Text) <> "" Then s1 = " and {g_anbar_m.code_g} in " & Val(t1.Text) & " to " & Val(t3.Text) & "" Else s1 = ""
+        If Trim(t5.Text) <> "" And Trim(t6.Text) <> "" Then s1 = " and {g_anbar_m.code_g} in " & Val(t5.Text) & " to " & Val(t6.Text) & "" Else s1 = ""
         'hesab mozo
         If IsDate(Form_salmalia.ShamsiToMiladi(Trim(t7.Text))) = True And IsDate(Form_salmalia.ShamsiToMiladi(Trim(t8.Text))) = True Then
             ' The dates are converted only to check that they are valid. The filter compares the
@@ -42,8 +42,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             s4 = " and ({g_anbar_m.code_mf} in " & Val(Mid(Trim(t9.Text), 4)) & " to " & Val(Mid(Trim(t11.Text), 4)) & " and {g_anbar_m.code_mf}<> 0 )"
         Else : s4 = ""
         End If
-        ' This uses the same condition as s1, so the exact code_a match is always added together
-        ' with the code_g range.
+        ' The warehouse boxes (t1, t3) filter the warehouse; the receipt numbers come from t5 and t6.
         If Trim(t1.Text) <> "" And Trim(t3.Text) <> "" Then s5 = " and ({g_anbar_m.code_a} =" & Val(t1.Text) & ")  " Else s5 = ""
         '''''''''''''''''''''''''''''' code gtoh
         If code_g_k1 <> 0 And code_g_k2 <> 0 And code_k_k1 <> 0 And code_k_k2 <> 0 Then
@@ -73,7 +72,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             Dim r As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             r.Load(Form_voroda.directory & "\report\Gabze_a_kh_m.rpt")
             rep_set.seting(r, "", "", "", "")
-            r.SetParameterValue("ha_as", Trim(t1.Text))
+            r.SetParameterValue("ha_as", Trim(t5.Text))
             r.SetParameterValue("ha_ta", Trim(t6.Text))
             r.SetParameterValue("date_as", Trim(t7.Text))
             r.SetParameterValue("date_ta", Trim(t8.Text))
@@ -85,8 +84,8 @@ Partial Public Class Form_gozaresh_Anbardaria
             r.SetParameterValue("m_m_ta", Trim(t11.Text))
             ' Commas are stripped before Val, because Val stops at the first comma and would read
             ' 1,000 as 1.
-            r.SetParameterValue("mab_ta", Val(Replace((t17.Text), ",", "")))
-            r.SetParameterValue("mab_as", Val(Replace((t18.Text), ",", "")))
+            r.SetParameterValue("mab_ta", Val(Replace((t18.Text), ",", "")))
+            r.SetParameterValue("mab_as", Val(Replace((t17.Text), ",", "")))
             ' The summary report appends s8, which is only blank or empty, so the amount range
             ' filters only the detailed report.
             r.RecordSelectionFormula = ("{g_anbar_m.salmali}=" & codesalmali) & s1 & s2 & s3 & s4 & s5 & s6 & s8
@@ -96,7 +95,7 @@ Partial Public Class Form_gozaresh_Anbardaria
             Dim r As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             r.Load(Form_voroda.directory & "\report\Gabze_a_tafz_m.rpt")
             rep_set.seting(r, "", "", "", "")
-            r.SetParameterValue("ha_as", Trim(t1.Text))
+            r.SetParameterValue("ha_as", Trim(t5.Text))
             r.SetParameterValue("ha_ta", Trim(t6.Text))
             r.SetParameterValue("date_as", Trim(t7.Text))
             r.SetParameterValue("date_ta", Trim(t8.Text))
@@ -106,8 +105,8 @@ Partial Public Class Form_gozaresh_Anbardaria
             r.SetParameterValue("m_m_ta", Trim(t11.Text))
             r.SetParameterValue("code_a", Trim(t1.Text))
             r.SetParameterValue("name_a", Trim(t2.Text))
-            r.SetParameterValue("mab_ta", Val(Replace((t17.Text), ",", "")))
-            r.SetParameterValue("mab_as", Val(Replace((t18.Text), ",", "")))
+            r.SetParameterValue("mab_ta", Val(Replace((t18.Text), ",", "")))
+            r.SetParameterValue("mab_as", Val(Replace((t17.Text), ",", "")))
             r.RecordSelectionFormula = ("{g_anbar_m.salmali}=" & codesalmali) & s1 & s2 & s3 & s4 & s5 & s6 & s7
             Form_gozaresh.CrystalReportViewer1.ReportSource = r
             Form_gozaresh.ShowDialog()
