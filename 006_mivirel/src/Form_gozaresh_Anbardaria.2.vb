@@ -73,6 +73,9 @@ Partial Public Class Form_gozaresh_Anbardaria
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = a2
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            a2.Close()
+            a2.Dispose()
         Else
             Dim a2 As New Entegale_kala_tafz
             rep_set.seting(a2, "", "", "", "")
@@ -88,6 +91,9 @@ Partial Public Class Form_gozaresh_Anbardaria
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = a2
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            a2.Close()
+            a2.Dispose()
         End If
     End Sub
 
