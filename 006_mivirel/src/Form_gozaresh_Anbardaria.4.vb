@@ -87,6 +87,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             Form_gozaresh.CrystalReportViewer1.ReportSource = crp
             ' ShowDialog blocks until the viewer window is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            crp.Close()
+            crp.Dispose()
 
             '===============================
         ElseIf Trim(c1.Text) = Trim(c1.Items.Item(1)) Then
@@ -111,6 +114,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             crp.RecordSelectionFormula = "{g_anbar.noe}='a' and {g_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5 & s6 & s7
             Form_gozaresh.CrystalReportViewer1.ReportSource = crp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            crp.Close()
+            crp.Dispose()
             '====================================================================================
         End If
     End Sub
