@@ -42,4 +42,43 @@ Public Class ReportTests
         ' Receipt 1's two lines, as g_anbar holds them.
         Assert.Equal({"1|11|4|2500", "1|11|2|3000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"code_g", "code_k", "tadad", "mab_v"}.Select(Function(c) Trim(r(c) & "")))).ToArray())
     End Sub
+
+    ' A parameter value the report was handed, as its header prints it.
+    Private Shared Function Parameter(viewer As Form, name As String) As String
+        Dim fields = Member(Member(Member(Member(viewer, "CrystalReportViewer1"), "ReportSource"), "DataDefinition"), "ParameterFields")
+        Return CStr(Member(fields.GetType().GetProperty("Item", {GetType(String)}).GetValue(fields, {name}), "CurrentValue"))
+    End Function
+
+    <Fact>
+    Public Sub TransfersReportPrintsTheTransfersOfItsOriginWarehouseRange()
+        Records.Base()
+        WarehouseTests.ClearDocuments()
+        Dim printed As String = Nothing, rows As DataTable = Nothing, from As String = Nothing, upTo As String = Nothing
+        Dim t = Answer()
+        Try
+            ' A registered transfer of 3 bags of cement from the central warehouse (91) to a second one (92), as the transfer window stores it.
+            Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
+            Sql("insert into entegal_anbar (salmali, code, date, code_a1, code_a2, r, code_k, name_k, vahad, tadad, name_a1, name_a2, code_k_g, code_k_k, Sabt, falag) values (@p0, 1, '1402/05/20', @p1, '92', 1, 11, @p2, @p3, 3, @p4, @p5, 1, 1, 1, '0')", CInt(Year), CStr(Anbar), "سیمان", "کیسه", "انبار مرکزی", "انبار فرعی")
+            ' The transfers tab, its origin warehouses from 91 to 92, as typed in its from and to boxes.
+            Within(Of Form_gozaresh_Anbardaria)(Sub() Item(Main, "گزارشانبارداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem2"), DevComponents.DotNetBar.TabItem)
+                    SetText(f, "TextBox21", CStr(Anbar))
+                    SetText(f, "TextBox19", "92")
+                    Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
+                        Sub(g)
+                            printed = Formula(g)
+                            rows = PrintedRows(g)
+                            from = Parameter(g, "anbar_a")
+                            upTo = Parameter(g, "anbar_ta")
+                        End Sub)
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.Equal({CStr(Anbar), "92"}, {from, upTo})
+        ' The one transfer line out of warehouse 91: 3 bags of item 11.
+        Assert.Equal({Anbar & "|92|11|3"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", {"code_a1", "code_a2", "code_k", "tadad"}.Select(Function(c) Trim(r(c) & "")))).ToArray())
+        Assert.Contains("{entegal_anbar.code_a1} in " & Anbar & " to 92", printed)
+    End Sub
 End Class
