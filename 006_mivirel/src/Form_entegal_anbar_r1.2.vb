@@ -257,15 +257,24 @@ Partial Public Class Form_entegal_anbar_r1
                 Dim con1 As New SqlClient.SqlCommand
                 con1.Connection = Form_voroda.con
                 ' Renumbers r to 1..n in the grid's displayed order, which is sorted by r, closing
-                ' gaps: rows 1,3,4 become 1,2,3. Each new value is never above the old one, so an
-                ' update never lands on a row that is still waiting. Rows that share an r value
-                ' are all rewritten by the first matching pass.
-                con1.CommandText = " update entegal_anbar set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(i2).Cells(0).Value.ToString)
+                ' gaps: rows 1,3,4 become 1,2,3. Each update sets one row to the negative of its
+                ' new number, so a renumbered row is never matched again and rows that share an r
+                ' value get separate numbers. The signs are turned back after the loop.
+                con1.CommandText = " update top (1) entegal_anbar set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(i2).Cells(0).Value.ToString)
                 con1.CommandType = CommandType.Text
-                con1.Parameters.AddWithValue("@r", i2 + 1)
+                con1.Parameters.AddWithValue("@r", -(i2 + 1))
                 con1.Parameters.AddWithValue("@code", TextBox1.Text)
                 con1.Parameters.AddWithValue("@salmali", codesalmali)
                 con1.ExecuteNonQuery()
+            Next
+            Dim con2 As New SqlClient.SqlCommand
+            con2.Connection = Form_voroda.con
+            con2.CommandText = " update entegal_anbar set r=-r  where code=@code and salmali=@salmali and r<0"
+            con2.Parameters.AddWithValue("@code", TextBox1.Text)
+            con2.Parameters.AddWithValue("@salmali", codesalmali)
+            con2.ExecuteNonQuery()
+            ' The ledgers are rebuilt after the renumbering, so they read the final line numbers.
+            For i2 = 0 To DataGridView1.Rows.Count - 1
 
                 ' When the first sabt_asnad row has Bazsazikardex set, each item's ledger is
                 ' rebuilt twice per row: once for the store in column 3 and once for the store in
