@@ -623,4 +623,42 @@ Public Class WarehouseTests
         Assert.Equal(1, CInt(Sql("select count(*) from mojode_aval_dore_amval_vahedha where code=1 and sh_amval=9001")))
         Assert.Equal(650000, CInt(Sql("select mablag_k from mojode_aval_dore_amval_vahedha where code=1 and sh_amval=9001")))
     End Sub
+
+    <Fact>
+    Public Sub EnterInTheTransferNumberBoxKeepsTheOpenTransferForItsRegistration()
+        Records.Base()
+        ClearDocuments()
+        Dim seen As New List(Of String)
+        Dim number As String = Nothing
+        ' The transfer window, which keeps the last transfer it showed, starts afresh as when the
+        ' program has not opened it yet; it is left so for the next tests too.
+        Forget("Form_entegal_anbar_r1")
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) Receipt(f, 4, 2500))
+            Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
+            Within(Of Form_entegal_anbar_r1)(Sub() Item(Main, "انتقالبینانبارهاToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/20")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox8", "92")
+                    Press(Member(f, "TextBox8"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "11")
+                    Cell(Grid(f), 0, 4, 3)
+                    ' The user tabs back into the number box, which selects its whole text, and
+                    ' presses Enter to go on to the date.
+                    Dim box = CType(Member(f, "TextBox1"), TextBox)
+                    box.Focus()
+                    box.SelectAll()
+                    Press(box, Keys.Enter)
+                    number = box.Text
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+            Forget("Form_entegal_anbar_r1")
+        End Try
+        Assert.Equal("1", number)
+        Assert.True(CBool(Sql("select Sabt from entegal_anbar where salmali=@p0 and code=1 and code_k=11 and tadad=3", CInt(Year))), String.Join(" / ", seen))
+    End Sub
 End Class
