@@ -83,10 +83,19 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
         Next
     End Function
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' Columns 3 and 4 hold dates. Slashes are stripped and the digits are read as a number and
-        ' regrouped, so 12345678 and 1234/56/78 both become 1234/56/78. Text that is not digits
-        ' reads as 0.
-        If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 4 Then DataGridView1.CurrentCell.Value = Format(Val(Replace(Trim(DataGridView1.CurrentCell.Value.ToString), "/", "")), "####/##/##")
+        ' Columns 3 and 4 hold dates. Typed digits are regrouped as 4/2/2, so 12345678 becomes
+        ' 1234/56/78; with slashes, each part is padded, so 1402/1/5 becomes 1402/01/05.
+        If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 4 Then
+            Dim d As String = Trim(Convert.ToString(DataGridView1.CurrentCell.Value))
+            If d <> "" Then
+                Dim p() As String = d.Split("/"c)
+                If p.Length = 3 Then
+                    DataGridView1.CurrentCell.Value = Format(Val(p(0)), "0000") & "/" & Format(Val(p(1)), "00") & "/" & Format(Val(p(2)), "00")
+                Else
+                    DataGridView1.CurrentCell.Value = Format(Val(Replace(d, "/", "")), "####/##/##")
+                End If
+            End If
+        End If
         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
         ' i is 0 when the edit is on the grid's last row, otherwise 1.
         If DataGridView1.CurrentCell.RowIndex = DataGridView1.RowCount - 1 Then
