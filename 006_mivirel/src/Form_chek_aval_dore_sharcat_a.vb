@@ -455,11 +455,19 @@ Public Class Form_chek_aval_dore_sharcat_a
                 DataGridView1.CurrentCell.Value = Math.Abs(Val(DataGridView1.CurrentCell.Value.ToString))
 
             End If
-            ' Strips any slashes and puts them back after the fourth and sixth digit, so eight
-            ' typed digits become "dddd/dd/dd" for ShamsiToMiladi. Fewer digits give a shorter
-            ' string that then fails the date check.
+            ' Typed digits are regrouped as 4/2/2, so eight digits become "dddd/dd/dd" for
+            ' ShamsiToMiladi; with slashes, each part is padded, so 1402/1/5 becomes 1402/01/05.
+            ' Fewer digits give a shorter string that then fails the date check.
             If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 4 Then
-                DataGridView1.CurrentCell.Value = Format(Val(Replace(Trim(DataGridView1.CurrentCell.Value.ToString), "/", "")), "####/##/##")
+                Dim d As String = Trim(Convert.ToString(DataGridView1.CurrentCell.Value))
+                If d <> "" Then
+                    Dim p() As String = d.Split("/"c)
+                    If p.Length = 3 Then
+                        DataGridView1.CurrentCell.Value = Format(Val(p(0)), "0000") & "/" & Format(Val(p(1)), "00") & "/" & Format(Val(p(2)), "00")
+                    Else
+                        DataGridView1.CurrentCell.Value = Format(Val(Replace(d, "/", "")), "####/##/##")
+                    End If
+                End If
             End If
             DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
