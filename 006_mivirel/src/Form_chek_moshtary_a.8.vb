@@ -310,7 +310,7 @@ Partial Public Class Form_chek_moshtary_a
         End If
 
 
-        If Not Trim(Form_filter_check_n_s_ma.TextBox10.Text) = "" And Not Trim(Form_filter_check_n_s_ma.TextBox27.Text) = "" Then
+        If Not Trim(Form_filter_check_n_s_ma.TextBox9.Text) = "" And Not Trim(Form_filter_check_n_s_ma.TextBox25.Text) = "" Then
             s9 = " and ({chek_nazde_sandog.code_pay} in " & Val(Form_filter_check_n_s_ma.TextBox9.Text) & " to " & Val(Form_filter_check_n_s_ma.TextBox25.Text) & ")"
         Else
             s9 = ""
