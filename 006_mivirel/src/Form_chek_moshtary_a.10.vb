@@ -4,9 +4,9 @@ Partial Public Class Form_chek_moshtary_a
     Private Sub print_va()
 
         ' Commas are stripped before Val because Val stops at the first comma: Val("1,200,000") is
-        ' 1, but after stripping it is 1200000. A zero or blank bound in either box turns the
-        ' amount filter off.
-        If Val(Replace(Trim(My.Forms.Form_filter_check_v_ma.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(My.Forms.Form_filter_check_v_ma.TextBox33.Text), ",", "")) <> 0 Then
+        ' 1, but after stripping it is 1200000. The amount range is added when both boxes are
+        ' filled in, so a zero lower bound still limits the amounts.
+        If Trim(My.Forms.Form_filter_check_v_ma.TextBox5.Text) <> "" And Trim(My.Forms.Form_filter_check_v_ma.TextBox33.Text) <> "" Then
             ' Crystal "in a to b" includes both ends.
             s1 = " and ({chek_vagozarshode_moshtary.mablag} in " & (Val(Replace(Trim(My.Forms.Form_filter_check_v_ma.TextBox5.Text), ",", ""))) & " to  " & (Val(Replace(Trim(My.Forms.Form_filter_check_v_ma.TextBox33.Text), ",", ""))) & ")"
         Else
