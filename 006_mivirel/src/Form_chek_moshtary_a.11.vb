@@ -8,9 +8,9 @@ Partial Public Class Form_chek_moshtary_a
     ''' </summary>
     Private Sub print_b()
 
-        ' Thousands separators are stripped before Val, so "1,500,000" becomes 1500000. A zero or
-        ' non-numeric bound turns the amount filter off.
-        If Val(Replace(Trim(Form_filter_check_b_m_a.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_check_b_m_a.TextBox33.Text), ",", "")) <> 0 Then
+        ' Thousands separators are stripped before Val, so "1,500,000" becomes 1500000. The amount
+        ' range is added when both boxes are filled in, so a zero lower bound still limits it.
+        If Trim(Form_filter_check_b_m_a.TextBox5.Text) <> "" And Trim(Form_filter_check_b_m_a.TextBox33.Text) <> "" Then
             s1 = " and ({chek_bargashty.mablag} in " & Val(Replace(Trim(Form_filter_check_b_m_a.TextBox5.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_check_b_m_a.TextBox33.Text), ",", "")) & ")"
 
         Else
@@ -72,8 +72,7 @@ Partial Public Class Form_chek_moshtary_a
             s8 = ""
         End If
 
-        ' Like the amount filter, this range is skipped when either bound is zero, not just when
-        ' it is blank.
+        ' This range is skipped when either bound is zero, not just when it is blank.
         If (Val(Form_filter_check_b_m_a.TextBox9.Text) <> 0 And Val(Form_filter_check_b_m_a.TextBox25.Text) <> 0) Then
             s9 = " and ({chek_bargashty.code_pay} in " & Val(Form_filter_check_b_m_a.TextBox9.Text) & " to  " & Val(Form_filter_check_b_m_a.TextBox25.Text) & ")"
         Else
