@@ -16,10 +16,9 @@ Partial Public Class Form_chek_moshtary_a
     ''' both of its ends are filled in.
     ''' </summary>
     Private Sub print_k()
-        ' Commas are stripped before Val, so "1,500,000" becomes 1500000. Val reads only the
-        ' leading digits, so text with no leading digits counts as 0, and a range with either end
-        ' at 0 adds no amount clause.
-        If Val(Replace(Trim(Form_filter_check_m_ka.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_check_m_ka.TextBox33.Text), ",", "")) <> 0 Then
+        ' Commas are stripped before Val, so "1,500,000" becomes 1500000. The amount range is
+        ' added when both boxes are filled in, so a zero lower bound still limits the amounts.
+        If Trim(Form_filter_check_m_ka.TextBox5.Text) <> "" And Trim(Form_filter_check_m_ka.TextBox33.Text) <> "" Then
             s1 = " and ({chek_kol_m.mablag} in " & Val(Replace(Trim(Form_filter_check_m_ka.TextBox5.Text), ",", "")) & " to " & Val(Replace(Trim(Form_filter_check_m_ka.TextBox33.Text), ",", "")) & ")"
         Else
             s1 = ""
