@@ -20,10 +20,9 @@ Partial Public Class Form_chek_sherkat_a
     ''' fiscal-year clause.
     ''' </summary>
     Private Sub print_vosoly()
-        ' Commas are removed before Val, so "1,250,000" gives 1250000. Because zero on either end
-        ' disables the filter, a range starting at 0, or text that is not a number, adds no amount
-        ' condition.
-        If Val(Replace(Trim(Form_filter_chek_sh2a.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_chek_sh2a.TextBox33.Text), ",", "")) <> 0 Then
+        ' Commas are removed before Val, so "1,250,000" gives 1250000. The amount range is added
+        ' when both boxes are filled in, so a range starting at 0 still limits the amounts.
+        If Trim(Form_filter_chek_sh2a.TextBox5.Text) <> "" And Trim(Form_filter_chek_sh2a.TextBox33.Text) <> "" Then
             'mablagh:
             s1 = " and ({chek_vosolshode_shercat.mablag} in " & Val(Replace(Trim(Form_filter_chek_sh2a.TextBox5.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_chek_sh2a.TextBox33.Text), ",", "")) & ")"
         Else
@@ -97,8 +96,8 @@ Partial Public Class Form_chek_sherkat_a
     ''' bound, code_bank included, goes through Val.
     ''' </summary>
     Private Sub print_b()
-        ' Zero or non-numeric text on either end leaves out the amount filter.
-        If Val(Replace(Trim(Form_filter_chek_sh3a.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_chek_sh3a.TextBox33.Text), ",", "")) <> 0 Then
+        ' A blank on either end leaves out the amount filter; a zero lower bound still applies.
+        If Trim(Form_filter_chek_sh3a.TextBox5.Text) <> "" And Trim(Form_filter_chek_sh3a.TextBox33.Text) <> "" Then
             's1:mablagh:
             s1 = " and ({chek_bargashty_shercat.mablag} in " & Val(Replace(Trim(Form_filter_chek_sh3a.TextBox5.Text), ",", "")) & " to " & Val(Replace(Trim(Form_filter_chek_sh3a.TextBox33.Text), ",", "")) & ")"
         Else
