@@ -17,9 +17,9 @@ Partial Public Class Form_chek_sherkat_a
 
     Private Sub print_k()
 
-        ' Commas are stripped so "1,250,000" reads as 1250000. A zero or blank in either bound
-        ' drops the amount filter.
-        If Val(Replace(Trim(Form_filter_chek_sh4a.TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(Form_filter_chek_sh4a.TextBox33.Text), ",", "")) <> 0 Then
+        ' Commas are stripped so "1,250,000" reads as 1250000. A blank in either bound drops the
+        ' amount filter; a zero lower bound still limits the amounts.
+        If Trim(Form_filter_chek_sh4a.TextBox5.Text) <> "" And Trim(Form_filter_chek_sh4a.TextBox33.Text) <> "" Then
             s1 = " and ({chek_kol_sh.mablag} in " & Val(Replace(Trim(Form_filter_chek_sh4a.TextBox5.Text), ",", "")) & " to " & Val(Replace(Trim(Form_filter_chek_sh4a.TextBox33.Text), ",", "")) & ")"
         Else
             s1 = ""
