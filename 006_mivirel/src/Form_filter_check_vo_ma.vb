@@ -63,9 +63,9 @@ Partial Public Class Form_filter_check_vo_ma
         Dim var_dryaft As String
         Dim var_sanad_daryaft As String
 
-        ' Commas are removed so "1,500,000" is read as 1500000. The amount filter applies only
-        ' when both bounds are nonzero, so an empty or 0 bound turns it off.
-        If Val(Replace(Trim(TextBox5.Text), ",", "")) <> 0 And Val(Replace(Trim(TextBox33.Text), ",", "")) <> 0 Then var_mablagh = " and (mablag between '" & Val(Replace(Trim(TextBox5.Text), ",", "")) & "' and '" & Val(Replace(Trim(TextBox33.Text), ",", "")) & "')" Else var_mablagh = ""
+        ' Commas are removed so "1,500,000" is read as 1500000. The amount filter applies when
+        ' both bounds are filled in, so a 0 lower bound still limits the amounts.
+        If Trim(TextBox5.Text) <> "" And Trim(TextBox33.Text) <> "" Then var_mablagh = " and (mablag between '" & Val(Replace(Trim(TextBox5.Text), ",", "")) & "' and '" & Val(Replace(Trim(TextBox33.Text), ",", "")) & "')" Else var_mablagh = ""
 
         ' Each range below applies only when both ends are filled in. Val turns non-numeric text
         ' into 0.
