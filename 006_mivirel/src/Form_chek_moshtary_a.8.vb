@@ -269,7 +269,7 @@ Partial Public Class Form_chek_moshtary_a
             s1 = ""
         End If
         If Not Trim(Form_filter_check_n_s_ma.TextBox3.Text) = "" And Not Trim(Form_filter_check_n_s_ma.TextBox32.Text) = "" Then
-            s2 = " and ({chek_nazde_sandog.sh_chek} in " & Trim(Form_filter_check_n_s_ma.TextBox3.Text) & " to " & Trim(Form_filter_check_n_s_ma.TextBox32.Text) & ")"
+            s2 = " and ({chek_nazde_sandog.sh_chek} in " & Val(Form_filter_check_n_s_ma.TextBox3.Text) & " to " & Val(Form_filter_check_n_s_ma.TextBox32.Text) & ")"
         Else
             s2 = ""
         End If
@@ -299,7 +299,7 @@ Partial Public Class Form_chek_moshtary_a
             s6 = ""
         End If
         If Not Trim(Form_filter_check_n_s_ma.TextBox20.Text) = "" And Not Trim(Form_filter_check_n_s_ma.TextBox17.Text) = "" Then
-            s7 = " and ({chek_nazde_sandog.daryaft} in " & Trim(Form_filter_check_n_s_ma.TextBox20.Text) & " to " & Trim(Form_filter_check_n_s_ma.TextBox17.Text) & ")"
+            s7 = " and ({chek_nazde_sandog.daryaft} in " & Val(Form_filter_check_n_s_ma.TextBox20.Text) & " to " & Val(Form_filter_check_n_s_ma.TextBox17.Text) & ")"
         Else
             s7 = ""
         End If
