@@ -259,9 +259,9 @@ Partial Public Class Form_chek_moshtary_a
         End Try
     End Function
     Private Sub print_n_s()
-        ' Commas are stripped before Val, so "1,500,000" becomes 1500000. A bound of 0 counts as
-        ' empty, so a range starting at 0 adds no amount filter.
-        If Not Val(Replace(Trim(Form_filter_check_n_s_ma.TextBox5.Text), ",", "")) = 0 And Not Val(Replace(Trim(Form_filter_check_n_s_ma.TextBox33.Text), ",", "")) = 0 Then
+        ' Commas are stripped before Val, so "1,500,000" becomes 1500000. The range is added when
+        ' both boxes are filled in, so a range starting at 0 still limits the amounts.
+        If Not Trim(Form_filter_check_n_s_ma.TextBox5.Text) = "" And Not Trim(Form_filter_check_n_s_ma.TextBox33.Text) = "" Then
             ' "in X to Y" is a Crystal range and includes both ends. A filter is only added when
             ' both ends are filled.
             s1 = " and ( {chek_nazde_sandog.mablag} in " & Val(Replace(Trim(Form_filter_check_n_s_ma.TextBox5.Text), ",", "")) & " to " & Val(Replace(Trim(Form_filter_check_n_s_ma.TextBox33.Text), ",", "")) & ")"
