@@ -79,4 +79,41 @@ Public Class ChequeBookTests
         Assert.Equal(1, CInt(Sql("select count(*) from dasta_chek where salmali=@p0 and code_b='5' and code_d=1", CInt(Year))))
         Assert.Contains(seen, Function(m) m.Contains("قبلا استفاده شده است"))
     End Sub
+    <Fact>
+    Public Sub ABouncedChequeWithNoReceiverAndBankZeroGoesBackToTheCashBox()
+        Connect()
+        Sql("delete from falag_form where salmali=@p0", CInt(Year))
+        Sql("delete from sal_mali where code=@p0", CInt(Year))
+        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
+        For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
+            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
+        Next
+        ' A bounced cheque of customer 12, given to no one (no receiver code) and with bank code 0.
+        Sql("insert into chek_bargashty (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_bank, code_chek) values (@p0, 1, 1800000, '556677', '1402/07/01', '1402/05/10', '3322', @p1, '12', @p2, '0', 7)", CInt(Year), "ملت", "حسن رضایی")
+        Dim failure As Exception = Nothing
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim answers = Answer()
+                               Try
+                                   ' The bounced tab: loaded, the cheque ticked, then its button to take the ticked cheques back.
+                                   Run(f, "Button50_Click", Nothing, EventArgs.Empty)
+                                   Dim g5 = CType(Member(f, "DataGridView5"), DataGridView)
+                                   g5.Rows(0).Cells(7).Value = True
+                                   Run(f, "Button41_Click", Nothing, EventArgs.Empty)
+                               Catch ex As Exception
+                                   failure = ex
+                               Finally
+                                   answers.Stop()
+                                   f.Close()
+                               End Try
+                           End Sub
+        t.Start()
+        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Assert.Equal(1, CInt(Sql("select count(*) from chek_nazde_sandog where salmali=@p0 and code_chek=7 and sh_chek='556677' and mablag=1800000", CInt(Year))))
+        Assert.Equal(0, CInt(Sql("select count(*) from chek_bargashty where salmali=@p0 and code_chek=7", CInt(Year))))
+    End Sub
 End Class
