@@ -116,4 +116,47 @@ Public Class ChequeBookTests
         Assert.Equal(1, CInt(Sql("select count(*) from chek_nazde_sandog where salmali=@p0 and code_chek=7 and sh_chek='556677' and mablag=1800000", CInt(Year))))
         Assert.Equal(0, CInt(Sql("select count(*) from chek_bargashty where salmali=@p0 and code_chek=7", CInt(Year))))
     End Sub
+    <Fact>
+    Public Sub CollectedChequesPrintedFromZeroToAnAmountLeaveOutLargerCheques()
+        Connect()
+        Sql("delete from falag_form where salmali=@p0", CInt(Year))
+        Sql("delete from sal_mali where code=@p0", CInt(Year))
+        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
+        For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
+            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
+        Next
+        ' Two cheques awaiting collection: 500,000 and 2,500,000.
+        For Each leaf In {({1, 500000}), ({2, 2500000})}
+            Sql("insert into chek_vosoly_moshtary (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_chek) values (@p0, @p1, @p2, @p3, '1402/06/10', '1402/05/01', '4455', @p4, '12', @p5, @p1)", CInt(Year), leaf(0), leaf(1), "88" & leaf(0), "ملی", "حسن رضایی")
+        Next
+        Dim failure As Exception = Nothing, rows As DataTable = Nothing
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim answers = Answer()
+                               Try
+                                   ' The collection tab, its filter's amount from 0 to 1,000,000, then Print.
+                                   CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem4"), DevComponents.DotNetBar.TabItem)
+                                   Dim filter = DefaultForm("Form_filter_check_vo_ma")
+                                   Run(filter, "hasf")
+                                   SetText(filter, "TextBox5", "0")
+                                   SetText(filter, "TextBox33", "1000000")
+                                   Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
+                                       Sub(g)
+                                           rows = PrintedRows(g)
+                                       End Sub)
+                               Catch ex As Exception
+                                   failure = ex
+                               Finally
+                                   answers.Stop()
+                                   f.Close()
+                               End Try
+                           End Sub
+        t.Start()
+        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Assert.Equal({"500000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) Trim(r("mablag") & "")).ToArray())
+    End Sub
 End Class
