@@ -99,18 +99,26 @@ Partial Public Class Form_factor_b_kharid_A
             DataGridView1.Columns(0).DataPropertyName = "r"
 
             If DataGridView1.Rows.Count > 0 Then
+                ' Every line first gets -1 - r (a missing r counts as 0), so no new number meets
+                ' an old one. The view is sorted by r, and each grid row then renumbers one line
+                ' still holding its old value. For example, 2, 5, 9 become 1, 2, 3, and 0, 1, 1
+                ' become 1, 2, 3.
+                Dim command0 As New SqlClient.SqlCommand()
+                command0.Connection = Form_voroda.con
+                command0.CommandText = " update factor_b_kharid2 set r=-1-isnull(r,0) where code_f_b=@code_f_b and salmali=@salmali"
+                command0.CommandType = CommandType.Text
+                command0.Parameters.AddWithValue("@code_f_b", CStr(Val(TextBox1.Text)))
+                command0.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+                command0.ExecuteNonQuery()
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
 
                     Dim command As New SqlClient.SqlCommand()
                     command.Connection = Form_voroda.con
-                    ' The view is sorted by r, so with distinct r values of 1 or more each new
-                    ' number i+1 is never above the old r and never matches a row still waiting to
-                    ' be renumbered. For example, 2, 5, 9 become 1, 2, 3. Rows that share one r
-                    ' value are all set to the same number by a single update.
-                    command.CommandText = " update factor_b_kharid2 set r=@r  where code_f_b='" & Val(TextBox1.Text) & "' and salmali=@salmali and r=" & Val(DataGridView1.Rows(i).Cells(0).Value.ToString())
+                    command.CommandText = " update top (1) factor_b_kharid2 set r=@r  where code_f_b='" & Val(TextBox1.Text) & "' and salmali=@salmali and r=@r_old"
                     command.CommandType = CommandType.Text
                     command.Parameters.AddWithValue("@r", i + 1)
                     command.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+                    command.Parameters.AddWithValue("@r_old", -1 - Val(DataGridView1.Rows(i).Cells(0).Value.ToString()))
 
                     command.ExecuteNonQuery()
 
