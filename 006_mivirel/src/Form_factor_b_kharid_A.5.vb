@@ -300,7 +300,7 @@ Partial Public Class Form_factor_b_kharid_A
                             da.SelectCommand.CommandType = CommandType.Text
                             da.Fill(ds, "pish_farz")
 
-                            If Trim(ds.Tables("pish_farz").Rows(0).Item(0).ToString) = "" Or Trim(ds.Tables("pish_farz").Rows(1).Item(0).ToString) = "" Or Trim(ds.Tables("pish_farz").Rows(2).Item(0).ToString) = "" Then
+                            If ds.Tables("pish_farz").Rows.Count < 3 OrElse (Trim(ds.Tables("pish_farz").Rows(0).Item(0).ToString) = "" Or Trim(ds.Tables("pish_farz").Rows(1).Item(0).ToString) = "" Or Trim(ds.Tables("pish_farz").Rows(2).Item(0).ToString) = "") Then
 
                                 Pmsgbox.ShowMessage(1, " مقادیر پیش فرض تعریف نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Else
