@@ -50,4 +50,57 @@ Public Class PurchaseTests
         Assert.Equal({1, 2, 3}, shown)
         Assert.Equal(3, stored)
     End Sub
+
+    <Fact>
+    Public Sub AssetSaleOpenedByCodeAndSavedKeepsItsGroupAndItem()
+        Records.Base()
+        WarehouseTests.ClearDocuments()
+        Sql("delete from forosh_amval where salmali=@p0", CInt(Year))
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Dim asset As Integer
+        Try
+            ' A desk (group 2, item 1) of the warehouse's opening assets, as its window numbers it.
+            Within(Of Form_mojode_aval_dore_amval)(Sub() Item(Main, "موجودیاولدورهمقداریToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/01/05")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    Press(Member(f, "TextBox6"), Keys.Enter)
+                    Cell(Grid(f), 0, 1, "21")
+                    Cell(Grid(f), 0, 6, 4000000)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+            asset = CInt(Sql("select sh_amval from mojode_aval_dore_amval where salmali=@p0 and code=1 and r=1", CInt(Year)))
+            ' Its sale 1, typed in and saved: the asset number (leaving its box names the desk), date and amount.
+            Within(Of Form_forosh_amval)(Sub() Item(Main, "فروشاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "t8", "1")
+                    SetText(f, "t1", CStr(asset))
+                    Run(f, "t1_Leave", Nothing, EventArgs.Empty)
+                    SetText(f, "t4", "1402/03/01")
+                    SetText(f, "t6", "3000000")
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+            ' The sale is opened again by its code, its amount corrected, and saved.
+            Within(Of Form_forosh_amval)(Sub() Item(Main, "فروشاموالToolStripMenuItem").PerformClick(),
+                Sub(f)
+                    SetText(f, "t8", "1")
+                    SetText(f, "t6", "3500000")
+                    Click(f, "SaveToolStripButton")
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Dim mab = CInt(Sql("select mab from forosh_amval where salmali=@p0 and code_f=1", CInt(Year)))
+        Dim groupCode = CInt(Sql("select code_g_k from forosh_amval where salmali=@p0 and code_f=1", CInt(Year)))
+        Dim itemCode = CInt(Sql("select code_m_k from forosh_amval where salmali=@p0 and code_f=1", CInt(Year)))
+        ' The asset and its sale are no record of the other jobs.
+        Sql("delete from forosh_amval where salmali=@p0", CInt(Year))
+        WarehouseTests.ClearDocuments()
+        Assert.True(asset > 0, String.Join(" / ", seen))
+        Assert.Equal(3500000, mab)
+        ' The sale still names the desk's group and item.
+        Assert.Equal(2, groupCode)
+        Assert.Equal(1, itemCode)
+    End Sub
 End Class
