@@ -3,6 +3,12 @@ Imports System.Data.SqlClient
 Partial Public Class Form_factor_kharid_a
     Inherits System.Windows.Forms.Form
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Returns False only for an unreadable date, a date outside the fiscal year, or a future date
     ''' the user declines. Dates that fall before earlier invoices or after later ones show a
@@ -68,11 +74,11 @@ Partial Public Class Form_factor_kharid_a
             ' missing neighbours.
             If Not IsDBNull(DS.Tables("max").Rows(0).Item(0)) Then
                 If Not IsDBNull(DS.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(DS.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(DS.Tables("min").Rows(0).Item(0)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(DS.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(DS.Tables("min").Rows(0).Item(0)) Then
                             ' Form_main.data1 is used as today's date. A later date needs an
                             ' explicit Yes; answering No leaves the result False.
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     date1 = True
 
@@ -89,8 +95,8 @@ Partial Public Class Form_factor_kharid_a
                         date1 = True
                     End If
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(DS.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(DS.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 date1 = True
                             End If
@@ -104,8 +110,8 @@ Partial Public Class Form_factor_kharid_a
                 End If
             Else
                 If Not IsDBNull(DS.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(DS.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) <= MiladiDate(DS.Tables("min").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 date1 = True
                             End If
@@ -118,7 +124,7 @@ Partial Public Class Form_factor_kharid_a
                     End If
 
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                         If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                             date1 = True
                         End If
