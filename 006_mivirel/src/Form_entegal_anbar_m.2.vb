@@ -8,6 +8,12 @@ Imports Microsoft.Office.Interop
 Partial Public Class Form_entegal_anbar_m
     Inherits System.Windows.Forms.Form
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Validates the date in TextBox2 against the financial year and against the dates of the
     ''' documents coded just before and after this one. Returns True when the user may move on.
@@ -79,10 +85,10 @@ Partial Public Class Form_entegal_anbar_m
                     If IsDBNull(ds.Tables("min").Rows(0).Item(0)) = False Then
 
 
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(CStr(ds.Tables("max").Rows(0).Item(0))) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(CStr(ds.Tables("min").Rows(0).Item(0))) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(CStr(ds.Tables("max").Rows(0).Item(0))) Then
+                            If MiladiDate(TextBox2.Text) <= MiladiDate(CStr(ds.Tables("min").Rows(0).Item(0))) Then
 
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                                If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                         Me.ActiveControl = TextBox6
                                         flag = True
@@ -109,10 +115,10 @@ Partial Public Class Form_entegal_anbar_m
                         End If
 
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(CStr(ds.Tables("max").Rows(0).Item(0))) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(CStr(ds.Tables("max").Rows(0).Item(0))) Then
                             ' A date after Form_main.data1 passes here only when the user answers
                             ' Yes.
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
 
                                     flag = True
@@ -131,8 +137,8 @@ Partial Public Class Form_entegal_anbar_m
                 Else
                     If IsDBNull(ds.Tables("min").Rows(0).Item(0)) = False Then
 
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(CStr(ds.Tables("min").Rows(0).Item(0))) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(CStr(ds.Tables("min").Rows(0).Item(0))) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
 
                                     flag = True
@@ -148,7 +154,7 @@ Partial Public Class Form_entegal_anbar_m
                             flag = True
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
 
                                 flag = True
