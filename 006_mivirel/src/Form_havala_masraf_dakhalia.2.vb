@@ -2,6 +2,12 @@ Imports System.Data.SqlClient
 Partial Public Class Form_havala_masraf_dakhalia
     Inherits System.Windows.Forms.Form
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Returns True when the date in TextBox2 may be saved. It must convert to a real date, fall
     ''' inside the current fiscal year, and lie between the dates of the previous and next vouchers
@@ -67,11 +73,11 @@ Partial Public Class Form_havala_masraf_dakhalia
             ' later one, and none.
             If Not IsDBNull(myds.Tables("max").Rows(0).Item(0)) Then
                 If Not IsDBNull(myds.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(myds.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(myds.Tables("min").Rows(0).Item(0)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(myds.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(myds.Tables("min").Rows(0).Item(0)) Then
                             ' A date later than Form_main.data1 needs a Yes to be accepted. On No,
                             ' data stays False.
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 Dim result As Boolean = Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes
                                 If result = True Then
                                     data = True
@@ -96,8 +102,8 @@ Partial Public Class Form_havala_masraf_dakhalia
                         data = True
                     End If
                 Else
-                    If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(myds.Tables("max").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) >= MiladiDate(myds.Tables("max").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             Dim result As Boolean = Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes
                             If result = True Then
                                 data = True
@@ -115,8 +121,8 @@ Partial Public Class Form_havala_masraf_dakhalia
                 End If
             Else
                 If Not IsDBNull(myds.Tables("min").Rows(0).Item(0)) Then
-                    If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(myds.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) <= MiladiDate(myds.Tables("min").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             Dim result As Boolean = Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes
                             If result = True Then
                                 data = True
@@ -132,7 +138,7 @@ Partial Public Class Form_havala_masraf_dakhalia
                     End If
                 Else
 
-                    If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                    If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                         Dim result As Boolean = Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes
                         If result = True Then
                             data = True
