@@ -28,6 +28,12 @@ Partial Public Class Form_pardakhta
     Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
 
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Checks the date in TextBox2 for validity, fiscal-year range and order against neighbouring
     ''' payment records. Returns True only when the entry may be kept.
@@ -99,11 +105,11 @@ Partial Public Class Form_pardakhta
                     If Not IsDBNull(ds1.Tables("min").Rows(0).Item(0)) Then
                         ' The new date must lie between the latest date of lower codes and the
                         ' earliest date of higher codes, inclusive, so equal dates are accepted.
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(CStr(ds1.Tables("max").Rows(0).Item(0))) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(CStr(ds1.Tables("min").Rows(0).Item(0))) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(CStr(ds1.Tables("max").Rows(0).Item(0))) Then
+                            If MiladiDate(TextBox2.Text) <= MiladiDate(CStr(ds1.Tables("min").Rows(0).Item(0))) Then
                                 ' A date after Form_main.data1 needs a Yes answer; No leaves the
                                 ' result False.
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                                If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                         Me.ActiveControl = TextBox6
                                         data = True
@@ -120,8 +126,8 @@ Partial Public Class Form_pardakhta
                             data = True
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(CStr(ds1.Tables("max").Rows(0).Item(0))) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(CStr(ds1.Tables("max").Rows(0).Item(0))) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     data = True
                                 End If
@@ -136,8 +142,8 @@ Partial Public Class Form_pardakhta
 
                 Else
                     If Not IsDBNull(ds1.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(CStr(ds1.Tables("min").Rows(0).Item(0))) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(CStr(ds1.Tables("min").Rows(0).Item(0))) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     data = True
                                 End If
@@ -149,7 +155,7 @@ Partial Public Class Form_pardakhta
                             data = True
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 data = True
                             End If
