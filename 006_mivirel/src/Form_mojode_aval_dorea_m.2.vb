@@ -2,6 +2,12 @@ Imports System.Data.SqlClient
 Partial Public Class Form_mojode_aval_dorea_m
     Inherits System.Windows.Forms.Form
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Returns True when focus may move on to the warehouse code. It checks, in order, that the
     ''' date parses, lies inside the fiscal year, lies between the neighbouring entries' dates, and
@@ -85,11 +91,11 @@ Partial Public Class Form_mojode_aval_dorea_m
 
                 If Not IsDBNull(ds.Tables("max").Rows(0).Item(0)) Then
                     If Not IsDBNull(ds.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds.Tables("max").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds.Tables("min").Rows(0).Item(0)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(ds.Tables("max").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) <= MiladiDate(ds.Tables("min").Rows(0).Item(0)) Then
                                 ' Form_main.data1 is the date compared against for the "later than
                                 ' system date" prompt.
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                                If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                         flag = True
                                     End If
@@ -106,8 +112,8 @@ Partial Public Class Form_mojode_aval_dorea_m
 
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds.Tables("max").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(ds.Tables("max").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     flag = True
                                 End If
@@ -122,8 +128,8 @@ Partial Public Class Form_mojode_aval_dorea_m
                     End If
                 Else
                     If Not IsDBNull(ds.Tables("min").Rows(0).Item(0)) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds.Tables("min").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(ds.Tables("min").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     flag = True
                                 End If
@@ -136,7 +142,7 @@ Partial Public Class Form_mojode_aval_dorea_m
 
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 flag = True
                             End If
