@@ -4,6 +4,12 @@ Partial Public Class Form_entegal_anbar_r1
 
     Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
 
+    Private Function MiladiDate(ByVal ShamsiDate As String) As Date
+        Dim md As String = ShamsiToMiladi(ShamsiDate)
+        If IsDate(md) Then Return CDate(md)
+        Return Date.MinValue
+    End Function
+
     ''' <summary>
     ''' Returns True when TextBox2 holds a date the caller may move past. It stays False on an
     ''' unparsable date, a date outside the fiscal year, or a refused future date.
@@ -56,9 +62,9 @@ Partial Public Class Form_entegal_anbar_r1
                 ' return True. A date after Form_main.data1 is kept only if the user answers Yes.
                 If (Not IsDBNull(ds1.Tables("max").Rows(0).Item(0))) Then
                     If (Not IsDBNull(ds1.Tables("min").Rows(0).Item(0))) Then
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds1.Tables("max").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds1.Tables("min").Rows(0).Item(0)) Then
-                                If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(ds1.Tables("max").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) <= MiladiDate(ds1.Tables("min").Rows(0).Item(0)) Then
+                                If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                     If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes Then
                                         Me.ActiveControl = TextBox6
                                         data = True
@@ -76,8 +82,8 @@ Partial Public Class Form_entegal_anbar_r1
                         End If
 
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) >= ShamsiToMiladi(ds1.Tables("max").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) >= MiladiDate(ds1.Tables("max").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes Then
                                     data = True
                                 End If
@@ -91,8 +97,8 @@ Partial Public Class Form_entegal_anbar_r1
                     End If
                 Else
                     If (Not IsDBNull(ds1.Tables("min").Rows(0).Item(0))) Then
-                        If ShamsiToMiladi(TextBox2.Text) <= ShamsiToMiladi(ds1.Tables("min").Rows(0).Item(0)) Then
-                            If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) <= MiladiDate(ds1.Tables("min").Rows(0).Item(0)) Then
+                            If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes Then
                                     data = True
                                 End If
@@ -104,7 +110,7 @@ Partial Public Class Form_entegal_anbar_r1
                             data = True
                         End If
                     Else
-                        If ShamsiToMiladi(TextBox2.Text) > ShamsiToMiladi(RTrim(Form_main.data1)) Then
+                        If MiladiDate(TextBox2.Text) > MiladiDate(RTrim(Form_main.data1)) Then
 
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.Yes Then
                                 data = True
