@@ -123,7 +123,7 @@ Partial Public Class Form_havala_masraf_dakhalia
         ' string are read, so the result covers the thousands group and the groups above it. The
         ' last three digits are left to Three, which is how print uses it. Example: "1234000"
         ' fills Alfa(2..4) with 0, 1 and 234.
-        For Loop1 = 1 To Int(Length / 3 + 0.99)
+        For Loop1 = 1 To Math.Min(4, Int(Length / 3 + 0.99))
             Alfa(4 - Loop1 + 1) = Val(Mid(strNum, 3 * (4 - Loop1) + 1, 3))
         Next Loop1
         Flag = False : strNum = "" : Loop1 = 0
