@@ -184,7 +184,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
         Next N
         ' Group count is the digit count divided by 3, rounded up. For 7 digits, Int(7/3+0.99) =
         ' 3.
-        For N = 1 To Int(Len_Renamed / 3 + 0.99)
+        For N = 1 To Math.Min(4, Int(Len_Renamed / 3 + 0.99))
             HNumber(4 - N + 1) = Val(Mid(Stg, 3 * (4 - N) + 1, 3))
         Next N
         Doted = False
