@@ -454,18 +454,27 @@ Partial Public Class Form_factor_forosh_a
         DataGridView1.Columns(0).DataPropertyName = "r"
         If DataGridView1.Rows.Count > 0 Then
             ' Rows are visited in r order, and each update matches the row's old r value, so row i
-            ' gets i + 1.
+            ' gets i + 1. Each update sets one row to the negative of its new number, so a
+            ' renumbered row is never matched again and rows that share an r value get separate
+            ' numbers. The signs are turned back after the loop.
             For i = 0 To DataGridView1.Rows.Count - 1
                 Dim cm As New SqlCommand
                 cm.Connection = Form_voroda.con
-                cm.CommandText = " update factor_forosh2 set r=@r " & " where code_f_f=@code_f_f and salmali=@salmali" & " and r=" & Val(DataGridView1.Rows(i).Cells(0).Value.ToString)
+                cm.CommandText = " update top (1) factor_forosh2 set r=@r " & " where code_f_f=@code_f_f and salmali=@salmali" & " and r=" & Val(DataGridView1.Rows(i).Cells(0).Value.ToString)
                 cm.CommandType = CommandType.Text
-                cm.Parameters.AddWithValue("@r", i + 1)
+                cm.Parameters.AddWithValue("@r", -(i + 1))
                 cm.Parameters.AddWithValue("@code_f_f", TextBox1.Text)
                 cm.Parameters.AddWithValue("@salmali", codesalmali)
 
                 cm.ExecuteNonQuery()
             Next
+            Dim cm2 As New SqlCommand
+            cm2.Connection = Form_voroda.con
+            cm2.CommandText = " update factor_forosh2 set r=-r where code_f_f=@code_f_f and salmali=@salmali and r<0"
+            cm2.CommandType = CommandType.Text
+            cm2.Parameters.AddWithValue("@code_f_f", TextBox1.Text)
+            cm2.Parameters.AddWithValue("@salmali", codesalmali)
+            cm2.ExecuteNonQuery()
         End If
 
         da.SelectCommand.CommandText = "SELECT * FROM  factor_forosh2 where code_f_f=@code_f_f and salmali=@salmali"
