@@ -250,16 +250,24 @@ Partial Public Class Form_sanada
                         Dim cmd1 As New SqlCommand()
                         cmd1.Connection = Form_voroda.con
                         ' The lines are renumbered 1..n in ascending r order, closing the gaps
-                        ' left by deleted lines. For example, r = 2, 5, 9 becomes 1, 2, 3. With
-                        ' distinct positive r values each new number is never larger than the old
-                        ' one, so no row already renumbered matches a later WHERE.
-                        cmd1.CommandText = " update sanad2 set r=@r  where code_s=@code_s and salmali=@salmali and r=" & Val(DataGridView1.Rows(x).Cells(0).Value.ToString)
+                        ' left by deleted lines. For example, r = 2, 5, 9 becomes 1, 2, 3. Each
+                        ' update sets one row to the negative of its new number, so no row already
+                        ' renumbered matches a later WHERE and lines that share an r value get
+                        ' separate numbers. The signs are turned back after the loop.
+                        cmd1.CommandText = " update top (1) sanad2 set r=@r  where code_s=@code_s and salmali=@salmali and r=" & Val(DataGridView1.Rows(x).Cells(0).Value.ToString)
                         cmd1.CommandType = CommandType.Text
-                        cmd1.Parameters.AddWithValue("@r", x + 1)
+                        cmd1.Parameters.AddWithValue("@r", -(x + 1))
                         cmd1.Parameters.AddWithValue("@code_s", TextBox1.Text)
                         cmd1.Parameters.AddWithValue("@salmali", codesalmali)
                         cmd1.ExecuteNonQuery()
                     Next
+                    Dim cmd2 As New SqlCommand()
+                    cmd2.Connection = Form_voroda.con
+                    cmd2.CommandText = " update sanad2 set r=-r  where code_s=@code_s and salmali=@salmali and r<0"
+                    cmd2.CommandType = CommandType.Text
+                    cmd2.Parameters.AddWithValue("@code_s", TextBox1.Text)
+                    cmd2.Parameters.AddWithValue("@salmali", codesalmali)
+                    cmd2.ExecuteNonQuery()
                 End If
                 ' The bound view still holds the old r values, so the lines are read again after
                 ' renumbering.
