@@ -324,23 +324,31 @@ Partial Public Class Form_daryaft_a
         DataGridView1.DataSource = views
         DataGridView1.Columns(0).DataPropertyName = "r"
         If DataGridView1.Rows.Count > 0 Then
-            ' Rows are renumbered 1..n in r order, for example 2, 5, 9 become 1, 2, 3. With
-            ' distinct positive r values sorted ascending, each new number is no larger than the
-            ' old one. So an update never lands on a row still waiting to be renumbered.
+            ' Rows are renumbered 1..n in r order, for example 2, 5, 9 become 1, 2, 3. Each
+            ' update sets one row to the negative of its new number, so it never lands on a row
+            ' still waiting to be renumbered and rows that share an r value get separate numbers.
+            ' The signs are turned back after the loop.
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
 
                 Dim cmd As New SqlCommand()
                 cmd.Connection = Form_voroda.con
-                cmd.CommandText = " update daryaft2 set r=@r  where code_d=@code_d and salmali=@salmali and r=" & Val(DataGridView1.Rows(i).Cells(0).Value.ToString)
+                cmd.CommandText = " update top (1) daryaft2 set r=@r  where code_d=@code_d and salmali=@salmali and r=" & Val(DataGridView1.Rows(i).Cells(0).Value.ToString)
 
                 cmd.CommandType = CommandType.Text
 
-                cmd.Parameters.AddWithValue("@r", i + 1)
+                cmd.Parameters.AddWithValue("@r", -(i + 1))
                 cmd.Parameters.AddWithValue("@code_d", TextBox1.Text)
                 cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                 cmd.ExecuteNonQuery()
 
             Next
+            Dim cmd2 As New SqlCommand()
+            cmd2.Connection = Form_voroda.con
+            cmd2.CommandText = " update daryaft2 set r=-r  where code_d=@code_d and salmali=@salmali and r<0"
+            cmd2.CommandType = CommandType.Text
+            cmd2.Parameters.AddWithValue("@code_d", TextBox1.Text)
+            cmd2.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+            cmd2.ExecuteNonQuery()
         End If
 
 
