@@ -120,22 +120,29 @@ Partial Public Class Form_mojode_aval_dorea_m
         DataGridView1.Columns(0).DataPropertyName = "r"
         If DataGridView1.Rows.Count > 0 Then
 
-            ' The lines are renumbered 1..n in their current r order. The rows are sorted
-            ' ascending, so with distinct positive r values the new number k+1 never exceeds the
-            ' old r. Because of that, an update never hits a row still waiting to be renumbered.
-            ' Example: r values 2, 5, 7 become 1, 2, 3.
+            ' The lines are renumbered 1..n in their current r order. Each update sets one row to
+            ' the negative of its new number, so an update never hits a row already renumbered
+            ' and rows that share an r value get separate numbers. The signs are turned back
+            ' after the loop. Example: r values 2, 5, 7 become 1, 2, 3.
             For k = 0 To DataGridView1.Rows.Count - 1
                 Dim cmd1 As New SqlCommand()
                 cmd1.Connection = Form_voroda.con
-                cmd1.CommandText = " update mojode_aval_dore_m set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(k).Cells(0).Value.ToString)
+                cmd1.CommandText = " update top (1) mojode_aval_dore_m set r=@r  where code=@code and salmali=@salmali and r=" & Val(DataGridView1.Rows(k).Cells(0).Value.ToString)
                 cmd1.CommandType = CommandType.Text
-                cmd1.Parameters.AddWithValue("@r", k + 1)
+                cmd1.Parameters.AddWithValue("@r", -(k + 1))
                 cmd1.Parameters.AddWithValue("@code", TextBox1.Text)
                 cmd1.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                 cmd1.ExecuteNonQuery()
 
 
             Next
+            Dim cmd2 As New SqlCommand()
+            cmd2.Connection = Form_voroda.con
+            cmd2.CommandText = " update mojode_aval_dore_m set r=-r  where code=@code and salmali=@salmali and r<0"
+            cmd2.CommandType = CommandType.Text
+            cmd2.Parameters.AddWithValue("@code", TextBox1.Text)
+            cmd2.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+            cmd2.ExecuteNonQuery()
         End If
 
         ' The first table still holds the r values from before renumbering. The data is therefore
