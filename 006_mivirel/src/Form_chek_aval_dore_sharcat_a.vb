@@ -761,20 +761,28 @@ Public Class Form_chek_aval_dore_sharcat_a
                 cmd_del.ExecuteNonQuery()
             End If
         Next
-        ' Renumbers the remaining rows 1..n in r order. Each new value is at most the old r and
-        ' they are assigned ascending, so each target is already free: r 1, 3, 4 become 1, 2, 3.
+        ' Renumbers the remaining rows 1..n in r order: r 1, 3, 4 become 1, 2, 3. Each update sets
+        ' one row to the negative of its new number, so a renumbered row is never matched again
+        ' and rows that share an r value get separate numbers. The signs are turned back after
+        ' the loop.
         Call data_show()
         If DataGridView1.Rows.Count > 0 Then
             For j2 As Integer = 0 To DataGridView1.Rows.Count - 1
                 Dim cmd_update_r As New SqlCommand
                 cmd_update_r.Connection = Form_voroda.con
-                cmd_update_r.CommandText = " update chek_avaldore_sharkat set r=@r  where salmali=@salmali and r=" & Val(DataGridView1.Rows(j2).Cells(0).Value.ToString)
+                cmd_update_r.CommandText = " update top (1) chek_avaldore_sharkat set r=@r  where salmali=@salmali and r=" & Val(DataGridView1.Rows(j2).Cells(0).Value.ToString)
                 cmd_update_r.CommandType = CommandType.Text
                 cmd_update_r.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
-                cmd_update_r.Parameters.AddWithValue("@r", j2 + 1)
+                cmd_update_r.Parameters.AddWithValue("@r", -(j2 + 1))
                 cmd_update_r.ExecuteNonQuery()
 
             Next
+            Dim cmd_sign_r As New SqlCommand
+            cmd_sign_r.Connection = Form_voroda.con
+            cmd_sign_r.CommandText = " update chek_avaldore_sharkat set r=-r  where salmali=@salmali and r<0"
+            cmd_sign_r.CommandType = CommandType.Text
+            cmd_sign_r.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+            cmd_sign_r.ExecuteNonQuery()
         End If
         Call data_show()
     End Sub
