@@ -344,6 +344,16 @@ Partial Public Class Form_factor_kharid_a
         Me.Focus()
     End Sub
 
+    Private Function claim_lock(ByVal code As String) As Boolean
+        Dim cmd As New SqlCommand
+        cmd.Connection = Form_voroda.con
+        cmd.CommandText = " update factor_kharid1 set falag='1' where code_f=@code and salmali=@salmali and (falag<>'1' or falag is null)"
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code", code)
+        cmd.Parameters.AddWithValue("@salmali", codesalmali)
+        Return cmd.ExecuteNonQuery() > 0
+    End Function
+
     ''' <summary>
     ''' This runs on every keystroke, so typing 12 opens and marks invoice 1, then releases it and
     ''' opens 12.
@@ -395,16 +405,11 @@ Partial Public Class Form_factor_kharid_a
 
         If ds.Tables("sanad_f").Rows.Count > 0 Then
             ' falag '1' means another form has the invoice open. Any other value lets this form
-            ' load it with t_ch first and then set falag to '1' itself.
-            If Trim(ds.Tables("sanad_f").Rows(0)(0).ToString) <> "1" Then
+            ' set falag to '1' itself (only where it is not '1' already, so of two forms opening
+            ' the invoice at once only one gets it) and then load it with t_ch.
+            If claim_lock(TextBox1.Text) Then
 
                 Call t_ch()
-                Dim cmd4 As New SqlClient.SqlCommand
-                cmd4.Connection = Form_voroda.con
-                cmd4.CommandText = " update factor_kharid1 set falag='1' where code_f=@code_f and salmali='" & codesalmali & "'"
-                cmd4.Parameters.AddWithValue("@code_f", TextBox1.Text)
-                cmd4.CommandType = CommandType.Text
-                cmd4.ExecuteNonQuery()
                 TextBox22.Text = Trim(TextBox1.Text)
             Else
                 Pmsgbox.ShowMessage(1, " فاکتور شماره " & Me.TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
