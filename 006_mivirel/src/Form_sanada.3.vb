@@ -343,6 +343,16 @@ Partial Public Class Form_sanada
         End Try
     End Sub
 
+    Private Function claim_lock(ByVal code As String) As Boolean
+        Dim cmd As New SqlCommand
+        cmd.Connection = Form_voroda.con
+        cmd.CommandText = " update sanad1 set falag='1' where code_s=@code and salmali=@salmali and (falag<>'1' or falag is null)"
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code", code)
+        cmd.Parameters.AddWithValue("@salmali", codesalmali)
+        Return cmd.ExecuteNonQuery() > 0
+    End Function
+
     Private Sub form_show()
         Try
             DataGridView1.EndEdit()
@@ -395,19 +405,13 @@ Partial Public Class Form_sanada
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "sanad_f")
         If ds.Tables("sanad_f").Rows.Count > 0 Then
-            ' falag '1' means the voucher is already open elsewhere. Otherwise it is loaded and
-            ' then flagged '1', so this form holds the lock until form_show releases it through
-            ' TextBox6.
-            If Trim(ds.Tables("sanad_f").Rows(0).Item(0).ToString) <> "1" Then
+            ' falag '1' means the voucher is already open elsewhere. Otherwise it is flagged '1'
+            ' (only where it is not '1' already, so of two forms opening it at once only one gets
+            ' it) and then loaded, so this form holds the lock until form_show releases it
+            ' through TextBox6.
+            If claim_lock(TextBox1.Text) Then
                 data_show1()
                 data_show2()
-                Dim cmd As New SqlCommand()
-                cmd.Connection = Form_voroda.con
-                cmd.CommandText = " update sanad1 set falag='1' where code_s=@code_s and salmali=@salmali"
-                cmd.CommandType = CommandType.Text
-                cmd.Parameters.AddWithValue("@code_s", TextBox1.Text)
-                cmd.Parameters.AddWithValue("@salmali", codesalmali)
-                cmd.ExecuteNonQuery()
 
                 TextBox6.Text = Trim(TextBox1.Text)
                 karbar = 0
