@@ -4,10 +4,20 @@ Imports System.Math
 Partial Public Class Form_factor_forosh_a
     Inherits System.Windows.Forms.Form
 
+    Private Function claim_lock(ByVal code As String) As Boolean
+        Dim cmd As New SqlCommand
+        cmd.Connection = Form_voroda.con
+        cmd.CommandText = " update factor_forosh1 set falag='1' where code_f_f=@code and salmali=@salmali and (falag<>'1' or falag is null)"
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code", code)
+        cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        Return cmd.ExecuteNonQuery() > 0
+    End Function
+
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         Dim dataAdapter As SqlDataAdapter
         Dim dataSet As DataSet
-        Dim command1, command2, command3 As SqlCommand
+        Dim command1, command2 As SqlCommand
 
         TextBox9.Clear()
         '-----check kardan bast bodan sanad---
@@ -60,16 +70,11 @@ Partial Public Class Form_factor_forosh_a
         If dataSet.Tables("sanad_f").Rows.Count > 0 Then
 
             ' Any falag other than "1", including an empty or null one, counts as unlocked.
-            If Trim(dataSet.Tables("sanad_f").Rows(0).Item(0).ToString) <> "1" Then
-                ' This marks the invoice as open here. TextBox27 then records the number so it is
-                ' released when the user moves on.
-                command3 = New SqlCommand()
-                command3.Connection = Form_voroda.con
-                command3.CommandText = " update factor_forosh1 set falag='1' where code_f_f=@code_f_f" & " and salmali=@salmali"
-                command3.Parameters.AddWithValue("@code_f_f", TextBox1.Text)
-                command3.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
-                command3.CommandType = CommandType.Text
-                command3.ExecuteNonQuery()
+            ' claim_lock sets falag to "1" only where it is not "1" already, so of two forms
+            ' opening the invoice at once only one gets it.
+            If claim_lock(TextBox1.Text) Then
+                ' The invoice is now marked as open here. TextBox27 then records the number so it
+                ' is released when the user moves on.
                 TextBox27.Text = Trim(TextBox1.Text)
                 factor_forosh1_show()
                 db_show()
