@@ -203,7 +203,7 @@ Public Class Form_entakhab_bank_pardakht_a
 
     Private Sub DataGridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView2.KeyDown
         If e.KeyCode = Keys.Right Then
-            DataGridView2.CurrentRow.Selected = False
+            If DataGridView2.CurrentRow IsNot Nothing Then DataGridView2.CurrentRow.Selected = False
             Me.ActiveControl = TextBox2
         End If
         ' The RowCount guard stops entakab from reading CurrentRow on an empty grid.
