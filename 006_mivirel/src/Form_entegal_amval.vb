@@ -277,8 +277,8 @@ Partial Public Class Form_entegal_amval
 
     Private Sub TextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
 
-        ' When the whole number is selected, any key clears it so the typed digits replace it.
-        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) Then
+        ' When the whole number is selected, a digit key clears it so the typed digits replace it.
+        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) And ((e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9)) Then
             TextBox1.Clear()
         End If
 
