@@ -320,9 +320,9 @@ Partial Public Class Form_mojode_aval_dorea_m
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
-        ' When the whole text is selected, any key clears the box before it is handled. This also
+        ' When the whole text is selected, a digit key clears the box before it is handled. This also
         ' raises TextChanged, which releases the held record.
-        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) Then TextBox1.Clear()
+        If Trim(TextBox1.SelectedText) = Trim(TextBox1.Text) And ((e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9)) Then TextBox1.Clear()
         If e.KeyCode = Keys.Enter Then
             ActiveControl = TextBox6
             TextBox6.SelectionStart = Len(TextBox6.Text)
