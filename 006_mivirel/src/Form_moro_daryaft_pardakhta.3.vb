@@ -14,47 +14,47 @@ Partial Public Class Form_moro_daryaft_pardakhta
             ' Commas are stripped so that grouped input such as "1,250,000" reaches Val as
             ' 1250000. Val stops at the first non-numeric character and yields 0 for text with no
             ' leading number.
-            s1 = "and ({moror_daryaft.code_d} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox16.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox15.Text), ",", "")) & ")"
+            s1 = " and ({moror_daryaft.code_d} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox16.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox15.Text), ",", "")) & ")"
         Else
             s1 = ""
         End If
         ' Both dates must convert to a valid Gregorian date before the range is used. The formula,
         ' however, compares the Shamsi text exactly as typed, not the converted value.
         If IsDate(ShamsiToMiladi(Trim(Form_filter_moro_daryafta.TextBox17.Text))) And IsDate(ShamsiToMiladi(Form_filter_moro_daryafta.TextBox3.Text)) Then
-            s2 = "and ({moror_daryaft.date} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox17.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox3.Text), ",", "")) & "')"
+            s2 = " and ({moror_daryaft.date} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox17.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox3.Text), ",", "")) & "')"
         Else
             s2 = ""
         End If
         If Trim(Form_filter_moro_daryafta.TextBox6.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox2.Text) <> "" Then
-            s3 = "and ({moror_daryaft.sanad} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox6.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox2.Text), ",", "")) & ")"
+            s3 = " and ({moror_daryaft.sanad} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox6.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox2.Text), ",", "")) & ")"
         Else
             s3 = ""
         End If
         If Trim(Form_filter_moro_daryafta.TextBox8.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox13.Text) <> "" Then
             ' These party codes are quoted, so Crystal compares them as text rather than as
             ' numbers.
-            s4 = "and ({moror_daryaft.code_pay} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox8.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox13.Text), ",", "")) & "')"
+            s4 = " and ({moror_daryaft.code_pay} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox8.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox13.Text), ",", "")) & "')"
         Else
             s4 = ""
         End If
         If Trim(Form_filter_moro_daryafta.TextBox20.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox18.Text) <> "" Then
-            s5 = "and ({moror_daryaft.code_dar} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox20.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox18.Text), ",", "")) & "')"
+            s5 = " and ({moror_daryaft.code_dar} in '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox20.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_daryafta.TextBox18.Text), ",", "")) & "')"
         Else
             s5 = ""
         End If
 
         If Trim(Form_filter_moro_daryafta.TextBox11.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox10.Text) <> "" Then
-            s6 = "and ( {moror_daryaft.sum} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox11.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox10.Text), ",", "")) & ")"
+            s6 = " and ( {moror_daryaft.sum} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox11.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox10.Text), ",", "")) & ")"
         Else
             s6 = ""
         End If
         If Trim(Form_filter_moro_daryafta.TextBox9.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox5.Text) <> "" Then
-            s7 = "and ({moror_daryaft.vaghe_nagde} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox9.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox5.Text), ",", "")) & ")"
+            s7 = " and ({moror_daryaft.vaghe_nagde} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox9.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox5.Text), ",", "")) & ")"
         Else
             s7 = ""
         End If
         If Trim(Form_filter_moro_daryafta.TextBox4.Text) <> "" And Trim(Form_filter_moro_daryafta.TextBox1.Text) <> "" Then
-            s8 = "and ({moror_daryaft.expr1} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox4.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox1.Text), ",", "")) & ")"
+            s8 = " and ({moror_daryaft.expr1} in " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox4.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_daryafta.TextBox1.Text), ",", "")) & ")"
         Else
             s8 = ""
         End If
@@ -71,7 +71,7 @@ Partial Public Class Form_moro_daryaft_pardakhta
         End If
         Dim rpt2 As New moror_daryaft
         seting(rpt2, "", "", "", "")
-        ' The salmali clause is always present, so every fragment must begin with "and" to append
+        ' The salmali clause is always present, so every fragment must begin with " and" to append
         ' cleanly. An empty fragment leaves the formula unchanged. The fragments are all joined by
         ' "and", so their order does not change the result.
         rpt2.RecordSelectionFormula = "{moror_daryaft.salmali}=" + codesalmali + "" + s1 + s2 + s3 + s4 + s6 + s7 + s8 + s9 + s5
@@ -88,51 +88,51 @@ Partial Public Class Form_moro_daryaft_pardakhta
         If Trim(Form_filter_moro_pardakhta.TextBox16.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox15.Text) <> "" Then
             ' This mirrors print_d with the payment report's fields, plus the extra expr4 range in
             ' s10.
-            s1 = "and ({moro_pardakht.code_p} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox16.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox15.Text), ",", "")) & ")"
+            s1 = " and ({moro_pardakht.code_p} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox16.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox15.Text), ",", "")) & ")"
         Else
             s1 = ""
         End If
         If IsDate(ShamsiToMiladi(Trim(Form_filter_moro_pardakhta.TextBox17.Text))) And IsDate(ShamsiToMiladi(Form_filter_moro_pardakhta.TextBox3.Text)) Then
-            s2 = "and ({moro_pardakht.date} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox17.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox3.Text), ",", "")) & "')"
+            s2 = " and ({moro_pardakht.date} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox17.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox3.Text), ",", "")) & "')"
         Else
             s2 = ""
         End If
         If Trim(Form_filter_moro_pardakhta.TextBox6.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox2.Text) <> "" Then
-            s3 = "and ({moro_pardakht.sanad} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox6.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox2.Text), ",", "")) & ")"
+            s3 = " and ({moro_pardakht.sanad} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox6.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox2.Text), ",", "")) & ")"
         Else
             s3 = ""
         End If
         If Trim(Form_filter_moro_pardakhta.TextBox8.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox13.Text) <> "" Then
-            s4 = "and ({moro_pardakht.code_pay} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox8.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox13.Text), ",", "")) & "')"
+            s4 = " and ({moro_pardakht.code_pay} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox8.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox13.Text), ",", "")) & "')"
         Else
             s4 = ""
         End If
         If Trim(Form_filter_moro_pardakhta.TextBox20.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox18.Text) <> "" Then
-            s5 = "and ({moro_pardakht.code_dar} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox20.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox18.Text), ",", "")) & "')"
+            s5 = " and ({moro_pardakht.code_dar} in '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox20.Text), ",", "")) & "' to  '" & Trim(Replace(Trim(Form_filter_moro_pardakhta.TextBox18.Text), ",", "")) & "')"
         Else
             s5 = ""
         End If
 
 
         If Trim(Form_filter_moro_pardakhta.TextBox11.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox10.Text) <> "" Then
-            s6 = "and ( {moro_pardakht.sum} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox11.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox10.Text), ",", "")) & ")"
+            s6 = " and ( {moro_pardakht.sum} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox11.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox10.Text), ",", "")) & ")"
         Else
             s6 = ""
         End If
         If Trim(Form_filter_moro_pardakhta.TextBox9.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox5.Text) <> "" Then
-            s7 = "and ({moro_pardakht.vaghe_nagde} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox9.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox5.Text), ",", "")) & ")"
+            s7 = " and ({moro_pardakht.vaghe_nagde} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox9.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox5.Text), ",", "")) & ")"
         Else
             s7 = ""
         End If
         If Trim(Form_filter_moro_pardakhta.TextBox4.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox1.Text) <> "" Then
-            s8 = "and ({moro_pardakht.expr5} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox4.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox1.Text), ",", "")) & ")"
+            s8 = " and ({moro_pardakht.expr5} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox4.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox1.Text), ",", "")) & ")"
         Else
             s8 = ""
         End If
 
         ' Only the payment filter has this second amount range. print_d never reads s10.
         If Trim(Form_filter_moro_pardakhta.TextBox22.Text) <> "" And Trim(Form_filter_moro_pardakhta.TextBox21.Text) <> "" Then
-            s10 = "and ({moro_pardakht.expr4} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox22.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox21.Text), ",", "")) & ")"
+            s10 = " and ({moro_pardakht.expr4} in " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox22.Text), ",", "")) & " to  " & Val(Replace(Trim(Form_filter_moro_pardakhta.TextBox21.Text), ",", "")) & ")"
         Else
             s10 = ""
         End If
