@@ -30,12 +30,12 @@ Partial Public Class Form_gozaresh_factora
 
                 ' Every fragment starts with " and " so it can be appended after the fiscal-year
                 ' clause, and an empty string switches that filter off. A range applies only when
-                ' both its ends are filled. The box text is put into the formula as it stands, so
-                ' these boxes must hold plain numbers. Crystal's "in a to b" includes both ends.
+                ' both its ends are filled. The number boxes go through Val, so only their numeric
+                ' value reaches the formula. Crystal's "in a to b" includes both ends.
                 If Trim(TextBox40.Text) <> "" And Trim(TextBox38.Text) <> "" Then
-                    ' The upper bound goes through Val, so non-numeric text becomes 0. The
+                    ' Both bounds go through Val, so non-numeric text becomes 0. The
                     ' anbar_ta parameter below uses the same Val value.
-                    s = " and {factor_kharid.code_a} in " & Trim(TextBox40.Text) & " to " & Val(TextBox38.Text) & ""
+                    s = " and {factor_kharid.code_a} in " & Val(TextBox40.Text) & " to " & Val(TextBox38.Text) & ""
                 Else
                     s = ""
                 End If
@@ -50,22 +50,22 @@ Partial Public Class Form_gozaresh_factora
                 If Trim(TextBox36.Text) <> "" And Trim(TextBox35.Text) <> "" And Trim(TextBox34.Text) <> "" And Trim(TextBox33.Text) <> "" Then
                     If Trim(TextBox36.Text) = Trim(TextBox34.Text) Then
                         ' Same group at both ends: both item bounds apply inside that one group.
-                        s1 = " and (( {factor_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") and ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Trim(TextBox33.Text) & " )  ) "
+                        s1 = " and (( {factor_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") and ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Val(TextBox33.Text) & " )  ) "
                     Else
                         If (Val(TextBox34.Text) - Val(TextBox36.Text)) = 1 Then
-                            s1 = " and (( {factor_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Trim(TextBox33.Text) & ") ) "
+                            s1 = " and (( {factor_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Val(TextBox33.Text) & ") ) "
                         Else
                             ' The Val(...)+1 and Val(...)-1 bounds cover only the groups strictly
                             ' between the two ends. Those two end groups are limited by their item
                             ' bounds.
-                            s1 = " and (( {factor_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Trim(TextBox33.Text) & ")  or({factor_kharid.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
+                            s1 = " and (( {factor_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_kharid.code_k_k} <= " & Val(TextBox33.Text) & ")  or({factor_kharid.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
                         End If
                     End If
                 Else
                     ' Without both item bounds, the range falls back to whole groups from
                     ' TextBox36 to TextBox34.
                     If Trim(TextBox36.Text) <> "" And Trim(TextBox34.Text) <> "" Then
-                        s1 = " and ({factor_kharid.code_k_g} in " & Trim(TextBox36.Text) & " to  " & Trim(TextBox34.Text) & ")"
+                        s1 = " and ({factor_kharid.code_k_g} in " & Val(TextBox36.Text) & " to  " & Val(TextBox34.Text) & ")"
                     Else
                         s1 = ""
                     End If
@@ -82,7 +82,7 @@ Partial Public Class Form_gozaresh_factora
                 ' The invoice-number column differs per table: code_f here, code_f_f for sales,
                 ' code_b_kharid uses code_f_b, and code_f_b_f for sale returns.
                 If Trim(TextBox32.Text) <> "" And Trim(TextBox30.Text) <> "" Then
-                    s4 = " and {factor_kharid.code_f} in " & Trim(TextBox32.Text) & " to  " & Trim(TextBox30.Text) & ""
+                    s4 = " and {factor_kharid.code_f} in " & Val(TextBox32.Text) & " to  " & Val(TextBox30.Text) & ""
                 Else
                     s4 = ""
                 End If
@@ -133,24 +133,24 @@ Partial Public Class Form_gozaresh_factora
             If ComboBox3.Text = ComboBox3.Items(1) Then
                 ' Same rules as the purchase block, on factor_forosh.
                 If Trim(TextBox40.Text) <> "" And Trim(TextBox38.Text) <> "" Then
-                    s = " and {factor_forosh.code_a} in " & Trim(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
+                    s = " and {factor_forosh.code_a} in " & Val(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
                 Else
                     s = ""
                 End If
 
                 If Trim(TextBox36.Text) <> "" And Trim(TextBox35.Text) <> "" And Trim(TextBox34.Text) <> "" And Trim(TextBox33.Text) <> "" Then
                     If Trim(TextBox36.Text) = Trim(TextBox34.Text) Then
-                        s1 = " and (( {factor_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") and ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Trim(TextBox33.Text) & " )  ) "
+                        s1 = " and (( {factor_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") and ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Val(TextBox33.Text) & " )  ) "
                     Else
                         If (Val(TextBox34.Text) - Val(TextBox36.Text)) = 1 Then
-                            s1 = " and (( {factor_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Trim(TextBox33.Text) & ") ) "
+                            s1 = " and (( {factor_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Val(TextBox33.Text) & ") ) "
                         Else
-                            s1 = " and (( {factor_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Trim(TextBox33.Text) & ")  or({factor_forosh.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
+                            s1 = " and (( {factor_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_forosh.code_k_k} <= " & Val(TextBox33.Text) & ")  or({factor_forosh.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
                         End If
                     End If
                 Else
                     If Trim(TextBox36.Text) <> "" And Trim(TextBox34.Text) <> "" Then
-                        s1 = " and ({factor_forosh.code_k_g} in " & Trim(TextBox36.Text) & " to  " & Trim(TextBox34.Text) & ")"
+                        s1 = " and ({factor_forosh.code_k_g} in " & Val(TextBox36.Text) & " to  " & Val(TextBox34.Text) & ")"
                     Else
                         s1 = ""
                     End If
@@ -163,7 +163,7 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox32.Text) <> "" And Trim(TextBox30.Text) <> "" Then
-                    s4 = " and {factor_forosh.code_f_f} in " & Trim(TextBox32.Text) & " to  " & Trim(TextBox30.Text) & ""
+                    s4 = " and {factor_forosh.code_f_f} in " & Val(TextBox32.Text) & " to  " & Val(TextBox30.Text) & ""
                 Else
                     s4 = ""
                 End If
@@ -192,7 +192,7 @@ Partial Public Class Form_gozaresh_factora
 
                 ' The sales-agent range (code_b) exists only for sales and sale returns.
                 If Trim(TextBox26.Text) <> "" And Trim(TextBox22.Text) <> "" Then
-                    s7 = " and {factor_forosh.code_b} in " & Trim(TextBox26.Text) & " to " & Trim(TextBox22.Text) & ""
+                    s7 = " and {factor_forosh.code_b} in " & Val(TextBox26.Text) & " to " & Val(TextBox22.Text) & ""
                 Else
                     s7 = ""
                 End If
@@ -205,24 +205,24 @@ Partial Public Class Form_gozaresh_factora
                 ' Same rules as the purchase block, on factor_b_kharid. s7 is cleared at the end
                 ' because this table takes no agent filter.
                 If Trim(TextBox40.Text) <> "" And Trim(TextBox38.Text) <> "" Then
-                    s = " and {factor_b_kharid.code_a} in " & Trim(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
+                    s = " and {factor_b_kharid.code_a} in " & Val(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
                 Else
                     s = ""
                 End If
 
                 If Trim(TextBox36.Text) <> "" And Trim(TextBox35.Text) <> "" And Trim(TextBox34.Text) <> "" And Trim(TextBox33.Text) <> "" Then
                     If Trim(TextBox36.Text) = Trim(TextBox34.Text) Then
-                        s1 = " and (( {factor_b_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") and ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Trim(TextBox33.Text) & " )  ) "
+                        s1 = " and (( {factor_b_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") and ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Val(TextBox33.Text) & " )  ) "
                     Else
                         If (Val(TextBox34.Text) - Val(TextBox36.Text)) = 1 Then
-                            s1 = " and (( {factor_b_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Trim(TextBox33.Text) & ") ) "
+                            s1 = " and (( {factor_b_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Val(TextBox33.Text) & ") ) "
                         Else
-                            s1 = " and (( {factor_b_kharid.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Trim(TextBox33.Text) & ")  or({factor_b_kharid.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
+                            s1 = " and (( {factor_b_kharid.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_kharid.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_b_kharid.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_kharid.code_k_k} <= " & Val(TextBox33.Text) & ")  or({factor_b_kharid.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
                         End If
                     End If
                 Else
                     If Trim(TextBox36.Text) <> "" And Trim(TextBox34.Text) <> "" Then
-                        s1 = " and ({factor_b_kharid.code_k_g} in " & Trim(TextBox36.Text) & " to  " & Trim(TextBox34.Text) & ")"
+                        s1 = " and ({factor_b_kharid.code_k_g} in " & Val(TextBox36.Text) & " to  " & Val(TextBox34.Text) & ")"
                     Else
                         s1 = ""
                     End If
@@ -236,7 +236,7 @@ Partial Public Class Form_gozaresh_factora
 
 
                 If Trim(TextBox32.Text) <> "" And Trim(TextBox30.Text) <> "" Then
-                    s4 = " and {factor_b_kharid.code_f_b} in " & Trim(TextBox32.Text) & " to " & Trim(TextBox30.Text) & ""
+                    s4 = " and {factor_b_kharid.code_f_b} in " & Val(TextBox32.Text) & " to " & Val(TextBox30.Text) & ""
                 Else
                     s4 = ""
                 End If
@@ -277,24 +277,24 @@ Partial Public Class Form_gozaresh_factora
                 ' Same rules as the sale block, on factor_b_forosh, including the code_b agent
                 ' range.
                 If Trim(TextBox40.Text) <> "" And Trim(TextBox38.Text) <> "" Then
-                    s = " and {factor_b_forosh.code_a} in " & Trim(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
+                    s = " and {factor_b_forosh.code_a} in " & Val(TextBox40.Text) & " to  " & Val(TextBox38.Text) & ""
                 Else
                     s = ""
                 End If
 
                 If Trim(TextBox36.Text) <> "" And Trim(TextBox35.Text) <> "" And Trim(TextBox34.Text) <> "" And Trim(TextBox33.Text) <> "" Then
                     If Trim(TextBox36.Text) = Trim(TextBox34.Text) Then
-                        s1 = " and (( {factor_b_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") and ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Trim(TextBox33.Text) & " )  ) "
+                        s1 = " and (( {factor_b_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") and ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Val(TextBox33.Text) & " )  ) "
                     Else
                         If (Val(TextBox34.Text) - Val(TextBox36.Text)) = 1 Then
-                            s1 = " and (( {factor_b_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Trim(TextBox33.Text) & ") ) "
+                            s1 = " and (( {factor_b_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Val(TextBox33.Text) & ") ) "
                         Else
-                            s1 = " and (( {factor_b_forosh.code_k_g}= " & Trim(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Trim(TextBox35.Text) & ") or ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Trim(TextBox33.Text) & ")  or({factor_b_forosh.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
+                            s1 = " and (( {factor_b_forosh.code_k_g}= " & Val(TextBox36.Text) & " and {factor_b_forosh.code_k_k} >= " & Val(TextBox35.Text) & ") or ( {factor_b_forosh.code_k_g}  =  " & Val(Trim(TextBox34.Text)) & " and  {factor_b_forosh.code_k_k} <= " & Val(TextBox33.Text) & ")  or({factor_b_forosh.code_k_g} in " & Val(Trim(TextBox36.Text)) + 1 & " to " & Val(Trim(TextBox34.Text)) - 1 & ")) "
                         End If
                     End If
                 Else
                     If Trim(TextBox36.Text) <> "" And Trim(TextBox34.Text) <> "" Then
-                        s1 = " and ({factor_b_forosh.code_k_g} in " & Trim(TextBox36.Text) & " to  " & Trim(TextBox34.Text) & ")"
+                        s1 = " and ({factor_b_forosh.code_k_g} in " & Val(TextBox36.Text) & " to  " & Val(TextBox34.Text) & ")"
                     Else
                         s1 = ""
                     End If
@@ -307,7 +307,7 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox32.Text) <> "" And Trim(TextBox30.Text) <> "" Then
-                    s4 = " and {factor_b_forosh.code_f_b_f} in " & Trim(TextBox32.Text) & " to " & Trim(TextBox30.Text) & ""
+                    s4 = " and {factor_b_forosh.code_f_b_f} in " & Val(TextBox32.Text) & " to " & Val(TextBox30.Text) & ""
                 Else
                     s4 = ""
                 End If
@@ -334,7 +334,7 @@ Partial Public Class Form_gozaresh_factora
                 End If
 
                 If Trim(TextBox26.Text) <> "" And Trim(TextBox22.Text) <> "" Then
-                    s7 = " and {factor_b_forosh.code_b} in " & Trim(TextBox26.Text) & " to  " & Trim(TextBox22.Text) & ""
+                    s7 = " and {factor_b_forosh.code_b} in " & Val(TextBox26.Text) & " to  " & Val(TextBox22.Text) & ""
                 Else
                     s7 = ""
                 End If
