@@ -160,10 +160,9 @@ Partial Public Class Form_chek_moshtary_a
         Dim ds As New DataSet
         da.SelectCommand = New System.Data.SqlClient.SqlCommand
         da.SelectCommand.Connection = Form_voroda.con
-        ' s1 through s17 are appended verbatim after the salmali condition. Each must be empty or
-        ' a complete fragment carrying its own leading connector, or the statement breaks before
-        ' "order by".
-        da.SelectCommand.CommandText = "SELECT *  FROm chek_kol_m  where  salmali=@salmali" & s1 & s2 & s3 & s4 & s5 & s6 & s7 & s8 & s9 & s10 & s11 & s12 & s13 & s14 & s15 & s16 & s17 & " order by date_chek"
+        ' The whole year's cheques are listed. s1 through s17 hold the printed report's formula
+        ' pieces, which are no SQL, so they stay out of this query.
+        da.SelectCommand.CommandText = "SELECT *  FROm chek_kol_m  where  salmali=@salmali order by date_chek"
         da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         da.SelectCommand.CommandType = CommandType.Text
         ' If the query fails, no "factor_kh5" table is created. The next Tables lookup then
