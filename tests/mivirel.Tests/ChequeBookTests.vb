@@ -159,4 +159,50 @@ Public Class ChequeBookTests
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
         Assert.Equal({"500000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) Trim(r("mablag") & "")).ToArray())
     End Sub
+    <Fact>
+    Public Sub AfterAPrintTheAllChequesTabStillListsTheChequesWhenTheBookReloads()
+        Connect()
+        Sql("delete from falag_form where salmali=@p0", CInt(Year))
+        Sql("delete from sal_mali where code=@p0", CInt(Year))
+        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
+        For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
+            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
+        Next
+        ' A bounced cheque of customer 12, given to no one, as in the test above.
+        Sql("insert into chek_bargashty (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_bank, code_chek) values (@p0, 1, 1800000, '556677', '1402/07/01', '1402/05/10', '3322', @p1, '12', @p2, '0', 7)", CInt(Year), "ملت", "حسن رضایی")
+        Dim failure As Exception = Nothing, all As New List(Of Object)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               Dim answers = Answer()
+                               Try
+                                   ' The bounced tab printed with its filter's amount from 0 to 2,000,000.
+                                   CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem5"), DevComponents.DotNetBar.TabItem)
+                                   Dim filter = DefaultForm("Form_filter_check_b_m_a")
+                                   Run(filter, "hasf")
+                                   SetText(filter, "TextBox5", "0")
+                                   SetText(filter, "TextBox33", "2000000")
+                                   Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) PrintedRows(g))
+                                   ' Then the cheque is taken back to the cash box, which reloads every tab.
+                                   Run(f, "Button50_Click", Nothing, EventArgs.Empty)
+                                   CType(Member(f, "DataGridView5"), DataGridView).Rows(0).Cells(7).Value = True
+                                   Run(f, "Button41_Click", Nothing, EventArgs.Empty)
+                                   Dim g6 = CType(Member(f, "DataGridView6"), DataGridView)
+                                   For Each r As DataGridViewRow In g6.Rows
+                                       all.Add(r.Cells(3).Value)
+                                   Next
+                               Catch ex As Exception
+                                   failure = ex
+                               Finally
+                                   answers.Stop()
+                                   f.Close()
+                               End Try
+                           End Sub
+        t.Start()
+        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Assert.Equal({CObj("556677")}, all.ToArray())
+    End Sub
 End Class
