@@ -65,6 +65,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 ' ShowDialog blocks until the user closes the viewer.
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             Else
                 Dim r As New gozareshe_mojoodye_kala_megdary2s
                 rep_set.seting(r, "", "", "", "")
@@ -89,6 +92,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             End If
 
 
@@ -117,6 +123,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             Else
                 Dim r As New gozareshe_mojoodye_Amval_megdary2s
                 rep_set.seting(r, "", "", "", "")
@@ -141,6 +150,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             End If
 
         End If
@@ -198,6 +210,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             Else
 
                 Dim r As New gozareshe_mojoodye_kala_megdary2
@@ -223,6 +238,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             End If
 
         Else
@@ -250,6 +268,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             Else
 
                 Dim r As New gozareshe_mojoodye_Amval_megdary2
@@ -275,6 +296,9 @@ Partial Public Class Form_gozaresh_Anbardaria
                 End If
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             End If
         End If
     End Sub
