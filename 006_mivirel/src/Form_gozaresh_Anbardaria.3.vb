@@ -139,6 +139,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             Form_gozaresh.CrystalReportViewer1.ReportSource = r
             ' ShowDialog blocks until the viewer window is closed.
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            r.Close()
+            r.Dispose()
         Else
             If Trim(c1.Text) = Trim(c1.Items(1)) Then
 
@@ -160,6 +163,9 @@ Partial Public Class Form_gozaresh_Anbardaria
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = r
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                r.Close()
+                r.Dispose()
             End If
         End If
 
