@@ -91,6 +91,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             r.RecordSelectionFormula = ("{g_anbar_m.salmali}=" & codesalmali) & s1 & s2 & s3 & s4 & s5 & s6 & s8
             Form_gozaresh.CrystalReportViewer1.ReportSource = r
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            r.Close()
+            r.Dispose()
         ElseIf Trim(c1.Text) = Trim(c1.Items(1)) Then
             Dim r As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             r.Load(Form_voroda.directory & "\report\Gabze_a_tafz_m.rpt")
@@ -110,6 +113,9 @@ Partial Public Class Form_gozaresh_Anbardaria
             r.RecordSelectionFormula = ("{g_anbar_m.salmali}=" & codesalmali) & s1 & s2 & s3 & s4 & s5 & s6 & s7
             Form_gozaresh.CrystalReportViewer1.ReportSource = r
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            r.Close()
+            r.Dispose()
         End If
     End Sub
 End Class
