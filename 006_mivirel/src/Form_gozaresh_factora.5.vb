@@ -389,6 +389,9 @@ Partial Public Class Form_gozaresh_factora
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozareshe_k
                 ' ShowDialog blocks until the viewer is closed, and only then does print_k return.
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozareshe_k.Close()
+                gozareshe_k.Dispose()
             End If
 
             If ComboBox3.Text = ComboBox3.Items(1) Then
@@ -438,6 +441,9 @@ Partial Public Class Form_gozaresh_factora
                 gozareshe_f.RecordSelectionFormula = "{factor_forosh.salmali}=" & codesalmali & "" & s5 & s1 & s2 & s & s4 & s6 & s7
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozareshe_f
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozareshe_f.Close()
+                gozareshe_f.Dispose()
 
             End If
 
@@ -479,6 +485,9 @@ Partial Public Class Form_gozaresh_factora
                 gozareshe_k_b.RecordSelectionFormula = "{factor_b_kharid.salmali}=" & codesalmali & "" & s5 & s1 & s2 & s & s4 & s6 & s7
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozareshe_k_b
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozareshe_k_b.Close()
+                gozareshe_k_b.Dispose()
             End If
 
             If ComboBox3.Text = ComboBox3.Items(3) Then
@@ -525,6 +534,9 @@ Partial Public Class Form_gozaresh_factora
                 gozareshe_f_b.RecordSelectionFormula = "{factor_b_forosh.salmali}=" & codesalmali & "" & s5 & s1 & s2 & s & s4 & s6 & s7
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozareshe_f_b
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozareshe_f_b.Close()
+                gozareshe_f_b.Dispose()
             End If
 
         End If
