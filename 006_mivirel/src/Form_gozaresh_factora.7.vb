@@ -44,6 +44,9 @@ Partial Public Class Form_gozaresh_factora
         report.RecordSelectionFormula = t & "salmali}=" & Val(codesalmali) & s5 & s1 & s2 & s & s4 & s6 & s7
         Form_gozaresh.CrystalReportViewer1.ReportSource = report
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        report.Close()
+        report.Dispose()
     End Sub
 
     ' " and {field} in a to b" when both ends are filled, else nothing.
