@@ -56,9 +56,23 @@ Public Class ReportTests
         Dim printed As String = Nothing, rows As DataTable = Nothing, from As String = Nothing, upTo As String = Nothing
         Dim t = Answer()
         Try
-            ' A registered transfer of 3 bags of cement from the central warehouse (91) to a second one (92), as the transfer window stores it.
+            ' A transfer of 3 bags of cement from the central warehouse (91) to a second one (92), made
+            ' and registered through the transfer window after a receipt of 4 bags. The window keeps the
+            ' last transfer it showed, so it starts afresh, as when the program has not opened it yet.
+            Forget("Form_entegal_anbar_r1")
+            Within(Of Form_Gabz_Anbar_riyali1)(Sub() Item(Main, "حوالهانبارمقداریToolStripMenuItem1").PerformClick(), Sub(f) WarehouseTests.Receipt(f, 4, 2500))
             Sql("insert into anbar (name, code, salmali) values (@p0, 92, @p1)", "انبار فرعی", CInt(Year))
-            Sql("insert into entegal_anbar (salmali, code, date, code_a1, code_a2, r, code_k, name_k, vahad, tadad, name_a1, name_a2, code_k_g, code_k_k, Sabt, falag) values (@p0, 1, '1402/05/20', @p1, '92', 1, 11, @p2, @p3, 3, @p4, @p5, 1, 1, 1, '0')", CInt(Year), CStr(Anbar), "سیمان", "کیسه", "انبار مرکزی", "انبار فرعی")
+            Within(Of Form_entegal_anbar_r1)(Sub() Item(Main, "انتقالبینانبارهاToolStripMenuItem1").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox2", "1402/05/20")
+                    SetText(f, "TextBox6", CStr(Anbar))
+                    SetText(f, "TextBox8", "92")
+                    Press(Member(f, "TextBox8"), Keys.Enter)
+                    Dim lines = CType(Member(f, "DataGridView1"), DataGridView)
+                    Cell(lines, 0, 1, "11")
+                    Cell(lines, 0, 4, 3)
+                    Click(f, "SaveToolStripButton")
+                End Sub)
             ' The transfers tab, its origin warehouses from 91 to 92, as typed in its from and to boxes.
             Within(Of Form_gozaresh_Anbardaria)(Sub() Item(Main, "گزارشانبارداریToolStripMenuItem1").PerformClick(),
                 Sub(f)
@@ -75,6 +89,7 @@ Public Class ReportTests
                 End Sub)
         Finally
             t.Stop()
+            Forget("Form_entegal_anbar_r1")
         End Try
         Assert.Equal({CStr(Anbar), "92"}, {from, upTo})
         ' The one transfer line out of warehouse 91: 3 bags of item 11.
