@@ -222,8 +222,8 @@ Public Class Form_shomaregozari_asnadSoratRiz
                     Pmsgbox.ShowMessage(1, "شماره گذاری برگه انجام نشد", "خطا ", , MessageBoxIcon.Error)
                 End If
             End If
-            ' Logged after either mode, even when the update failed, since the Catch above does
-            ' not exit. The from number goes into sh_m_as and the offset text into date_m_as.
+            ' Logged after either mode, even when the update failed, since a failure above only
+            ' shows a message. The from number goes into sh_m_as and the offset text into date_m_as.
             objDbfunctions.funNonQry("insert into g_karbaran (code_k,name_k,noe_m,sh_m_as,date_m_as,amal,date_amal_as,time_amal_as,sharh_amal,salmali)values( " & Val(set_data.code) & " , '" & Trim(set_data.name_karbar).Replace("'", "''") & "' , 'برگه' , " & Val(TextBox1.Text) & " , '" & Trim(TextBox2.Text).Replace("'", "''") & "' , 'شماره گذاری مجدد' , '" & date_roze & "' , '" & Trim(Form_Main_mali_a1.ToolStripTextBox2.Text).Replace("'", "''") & "','',"  & id_salmali & " ) ")
 
             ' Reloads the grid and clears both boxes so the new numbering is shown.
