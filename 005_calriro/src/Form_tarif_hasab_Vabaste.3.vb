@@ -18,11 +18,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         ' At the first level, code_m is taken from the text box. Deletion is refused while any row
         ' under it has code_m1 > 0, so only childless entries are removed.
         If TabControl1.SelectedTab.Name = "TabItem2" Then
-            If Not Integer.TryParse(Trim(TextBox1.Text), code_m) Then
-                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextBox1.Focus()
-                Exit Sub
-            End If
+            If Not ReadLevelCode(code_m) Then Exit Sub
             ' code_m1=0 limits the voucher check to rows recorded at exactly this first level.
             sh = " and code_m1=0 " : shd = " and code_m1d=0 "
             dtab = objDbfunctions.FunQry("SELECT top(1) code_groh from zirgroh_vabaste  where code_groh ='" & SqlText(TextBoxX8.Text) & "' and   code_m='" & code_m & "' and  code_m1>0  and   code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
@@ -35,11 +31,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         If TabControl1.SelectedTab.Name = "TabItem3" Then
             ' This level reuses the code_m already held in the field from an earlier selection.
             ' Only code_m1 comes from the text box.
-            If Not Integer.TryParse(Trim(TextBox1.Text), code_m1) Then
-                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextBox1.Focus()
-                Exit Sub
-            End If
+            If Not ReadLevelCode(code_m1) Then Exit Sub
             sh = " and code_m2=0   and code_m1='" & code_m1 & "'   "
             shd = " and code_m2d=0   and code_m1d='" & code_m1 & "'   "
 
@@ -54,11 +46,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
         If TabControl1.SelectedTab.Name = "TabItem4" Then
             ' code_m and code_m1 are carried over from earlier selections. Only code_m2 is read
             ' here.
-            If Not Integer.TryParse(Trim(TextBox1.Text), code_m2) Then
-                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextBox1.Focus()
-                Exit Sub
-            End If
+            If Not ReadLevelCode(code_m2) Then Exit Sub
             sh = " and code_m3=0   and code_m1='" & code_m1 & "'   and code_m2='" & code_m2 & "'   "
             shd = " and code_m3d=0  and code_m1d='" & code_m1 & "'    and code_m2d='" & code_m2 & "'    "
 
@@ -72,11 +60,7 @@ Partial Public Class Form_tarif_hasab_Vabaste
 
         ' No child check here, since code_m3 is the deepest of the four levels.
         If TabControl1.SelectedTab.Name = "TabItem5" Then
-            If Not Integer.TryParse(Trim(TextBox1.Text), code_m3) Then
-                Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                TextBox1.Focus()
-                Exit Sub
-            End If
+            If Not ReadLevelCode(code_m3) Then Exit Sub
             sh = " and code_m3='" & code_m3 & "'   and code_m1='" & code_m1 & "'   and code_m2='" & code_m2 & "'   "
             shd = " and code_m3d='" & code_m3 & "'  and code_m1d='" & code_m1 & "'    and code_m2d='" & code_m2 & "'    "
         End If
@@ -153,6 +137,17 @@ Partial Public Class Form_tarif_hasab_Vabaste
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Reads the code typed in TextBox1 into the level field del2 deletes at. A code that is not an
+    ''' Integer sets the field to 0 (as TryParse does), shows the message and puts the focus back.
+    ''' </summary>
+    Private Function ReadLevelCode(ByRef code As Integer) As Boolean
+        If Integer.TryParse(Trim(TextBox1.Text), code) Then Return True
+        Pmsgbox.ShowMessage(1, "لطفا کد گروه را وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+        TextBox1.Focus()
+        Return False
+    End Function
     '***************************************************************
 
     Private Sub del()
