@@ -276,28 +276,28 @@ Partial Public Class Form_soratvazyat
         ' and Three gets 300. The text must be digits only, because CType throws on anything else;
         ' the error is then shown and nothing is printed.
         Try
-        If Len(Trim(TextboxX_fensaro4.Text)) > 3 Then
-            ' If the last three digits give no words from Three (as with "000"), the " و " joiner
-            ' is left out so the phrase does not end in a dangling conjunction.
-            If (Trim(Three(CType(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3), Integer)))) = "" Then
+            If Len(Trim(TextboxX_fensaro4.Text)) > 3 Then
+                ' If the last three digits give no words from Three (as with "000"), the " و " joiner
+                ' is left out so the phrase does not end in a dangling conjunction.
+                If (Trim(Three(CType(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3), Integer)))) = "" Then
 
-                str = (Adad(CType(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000", Double))) & " ریال"
+                    str = (Adad(CType(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000", Double))) & " ریال"
+
+                Else
+
+
+                    str = (Adad(CType(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000", Double))) & " و " & (Three(CType(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3), Integer))) & " ریال"
+
+                End If
+
 
             Else
 
 
-                str = (Adad(CType(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000", Double))) & " و " & (Three(CType(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3), Integer))) & " ریال"
-
+                ' Up to three characters are read with Val, so non-numeric text becomes 0 here instead
+                ' of throwing.
+                str = (Three(CType(Trim((Val(Me.TextboxX_fensaro4.Text) & "")), Integer))) & " ریال"
             End If
-
-
-        Else
-
-
-            ' Up to three characters are read with Val, so non-numeric text becomes 0 here instead
-            ' of throwing.
-            str = (Three(CType(Trim((Val(Me.TextboxX_fensaro4.Text) & "")), Integer))) & " ریال"
-        End If
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
