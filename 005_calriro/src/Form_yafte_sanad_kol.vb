@@ -61,8 +61,7 @@ Partial Class Form_yafte_sanad_kol
             ' code_m3), built the same way as the account range. Val turns empty or non-numeric
             ' text into 0, and a 0 switches that level off.
             Try
-                ' This deepest branch is chosen from TextBox9, TextBoxX3, t1, t2 and t3, and TextBox9
-                ' is put into the SQL as given.
+                ' This deepest branch is chosen only with TextBox9, TextBoxX3, t1, t2 and t3 all above 0.
                 If Val(Form_search_sanad_kol.TextBox9.Text) > 0 And Val(Form_search_sanad_kol.TextBoxX3.Text) > 0 And Val(Form_search_sanad_kol.t1.Text) > 0 And Val(Form_search_sanad_kol.t2.Text) > 0 And Val(Form_search_sanad_kol.t3.Text) > 0 Then
                     s_vabaste1 = " and (( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh >" & Val(Form_search_sanad_kol.TextBoxX3.Text) & ") or " & " ( sanad2.code_goroh >" & Val(Form_search_sanad_kol.TextBox9.Text) & ") or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t1.Text) & " and  sanad2.code_m2 > " & Val(Form_search_sanad_kol.t2.Text) & " ) or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 > " & Val(Form_search_sanad_kol.t1.Text) & "  )or" & " ( sanad2.code_goroh =" & Val(Form_search_sanad_kol.TextBox9.Text) & " and  sanad2.code_zirgoroh =" & Val(Form_search_sanad_kol.TextBoxX3.Text) & " and  sanad2.code_m1 = " & Val(Form_search_sanad_kol.t1.Text) & " and  sanad2.code_m2 = " & Val(Form_search_sanad_kol.t2.Text) & " and  sanad2.code_m3 >= " & Val(Form_search_sanad_kol.t3.Text) & " )  ) "
 
