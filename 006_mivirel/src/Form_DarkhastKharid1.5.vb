@@ -357,10 +357,6 @@ Partial Public Class Form_DarkhastKharid1
                     t6.Focus()
                     Exit Sub
                 End If
-                If Trim(t6.Text) = "" Then
-                    Call Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ")
-                    Exit Sub
-                End If
                 Dim dtt As New DataTable()
                 ' A row counts as incomplete when it has no item or no quantity, when g1 or g2 is
                 ' '0', or, for asset groups only, when g3 or g4 is '0'.
