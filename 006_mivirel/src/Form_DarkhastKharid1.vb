@@ -184,48 +184,48 @@ Partial Public Class Form_DarkhastKharid1
                     End With
                 Next
             End If
-                dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator, g1, k1, m1, t11, t21, v11, v21,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & modPublic.codesalmali & "'  ", ClsFunction.DataType.DataTable)
-                ' Header fields, account codes and the grid are loaded whenever the request's
-                ' header row is found, whether or not it has lines yet.
-                If dt.Rows.Count > 0 Then
-                    t2.Text = Trim(dt.Rows(0)(0).ToString)
-                    th.Text = Trim(dt.Rows(0)("DateHavale").ToString)
-                    ' DateHavale is shown only if it converts to a date. Otherwise the request
-                    ' date is used.
-                    If Not IsDate(ShamsiToMiladi(th.Text)) Then
-                        th.Text = Trim(dt.Rows(0)(0).ToString)
-                    End If
-                    TextBox10.Text = Trim(dt.Rows(0)(1).ToString)
-                    t7.Text = Trim(dt.Rows(0)(2).ToString)
-                    ' The two parts are joined as text before Val. For example, "12" and "345"
-                    ' give 12345.
-                    t3.Text = Val(dt.Rows(0)(3).ToString.Trim & dt.Rows(0)(4).ToString.Trim)
-                    t5.Text = Val(dt.Rows(0)(5).ToString.Trim & dt.Rows(0)(6).ToString.Trim)
-                    TextBox1.Text = Trim(dt.Rows(0)(7).ToString)
-                    TextBox2.Text = Trim(dt.Rows(0)(8).ToString)
-                    ' The header account codes become the default account (g2..v22) for lines
-                    ' added by insert2.
-                    code_g = Val(dt.Rows(0)("g1").ToString.Trim)
-                    code_k = Val(dt.Rows(0)("k1").ToString.Trim)
-                    code_m = Val(dt.Rows(0)("m1").ToString.Trim)
-                    code_t1 = Val(dt.Rows(0)("t11").ToString.Trim)
-                    code_t2 = Val(dt.Rows(0)("t21").ToString.Trim)
-                    code_v1 = Val(dt.Rows(0)("v11").ToString.Trim)
-                    code_v2 = Val(dt.Rows(0)("v21").ToString.Trim)
-                    ' These are cleared first so that a missing account match leaves them blank
-                    ' rather than stale.
-                    tt1.Clear()
-                    tt2.Clear()
-                    ttt1.Text = Trim(dt.Rows(0)("foroshandeh").ToString)
-                    ttt2.Text = Trim(dt.Rows(0)("foroshandehadress").ToString)
-
-                    dt = objDbfunctions.FunQry("SELECT code_hv,name_hv  FROM  " & Fensaro.set_data.databaseName & ".dbo.Code_hasabAll('" & modPublic.codesalmali & "')  where  code_g=" & code_g & " and code_k=" & code_k & " and code_m=" & code_m & " and code_t=" & code_t1 & " and code_t2=" & code_t2 & " and code_groh=" & code_v1 & " and code_zirgroh=" & code_v2 & " and salmali='" & modPublic.codesalmali & "'  ", ClsFunction.DataType.DataTable)
-                    If dt.Rows.Count > 0 Then
-                        tt1.Text = Trim(dt.Rows(0)(0).ToString)
-                        tt2.Text = Trim(dt.Rows(0)(1).ToString)
-                    End If
-                    db_show()
+            dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator, g1, k1, m1, t11, t21, v11, v21,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & modPublic.codesalmali & "'  ", ClsFunction.DataType.DataTable)
+            ' Header fields, account codes and the grid are loaded whenever the request's
+            ' header row is found, whether or not it has lines yet.
+            If dt.Rows.Count > 0 Then
+                t2.Text = Trim(dt.Rows(0)(0).ToString)
+                th.Text = Trim(dt.Rows(0)("DateHavale").ToString)
+                ' DateHavale is shown only if it converts to a date. Otherwise the request
+                ' date is used.
+                If Not IsDate(ShamsiToMiladi(th.Text)) Then
+                    th.Text = Trim(dt.Rows(0)(0).ToString)
                 End If
+                TextBox10.Text = Trim(dt.Rows(0)(1).ToString)
+                t7.Text = Trim(dt.Rows(0)(2).ToString)
+                ' The two parts are joined as text before Val. For example, "12" and "345"
+                ' give 12345.
+                t3.Text = Val(dt.Rows(0)(3).ToString.Trim & dt.Rows(0)(4).ToString.Trim)
+                t5.Text = Val(dt.Rows(0)(5).ToString.Trim & dt.Rows(0)(6).ToString.Trim)
+                TextBox1.Text = Trim(dt.Rows(0)(7).ToString)
+                TextBox2.Text = Trim(dt.Rows(0)(8).ToString)
+                ' The header account codes become the default account (g2..v22) for lines
+                ' added by insert2.
+                code_g = Val(dt.Rows(0)("g1").ToString.Trim)
+                code_k = Val(dt.Rows(0)("k1").ToString.Trim)
+                code_m = Val(dt.Rows(0)("m1").ToString.Trim)
+                code_t1 = Val(dt.Rows(0)("t11").ToString.Trim)
+                code_t2 = Val(dt.Rows(0)("t21").ToString.Trim)
+                code_v1 = Val(dt.Rows(0)("v11").ToString.Trim)
+                code_v2 = Val(dt.Rows(0)("v21").ToString.Trim)
+                ' These are cleared first so that a missing account match leaves them blank
+                ' rather than stale.
+                tt1.Clear()
+                tt2.Clear()
+                ttt1.Text = Trim(dt.Rows(0)("foroshandeh").ToString)
+                ttt2.Text = Trim(dt.Rows(0)("foroshandehadress").ToString)
+
+                dt = objDbfunctions.FunQry("SELECT code_hv,name_hv  FROM  " & Fensaro.set_data.databaseName & ".dbo.Code_hasabAll('" & modPublic.codesalmali & "')  where  code_g=" & code_g & " and code_k=" & code_k & " and code_m=" & code_m & " and code_t=" & code_t1 & " and code_t2=" & code_t2 & " and code_groh=" & code_v1 & " and code_zirgroh=" & code_v2 & " and salmali='" & modPublic.codesalmali & "'  ", ClsFunction.DataType.DataTable)
+                If dt.Rows.Count > 0 Then
+                    tt1.Text = Trim(dt.Rows(0)(0).ToString)
+                    tt2.Text = Trim(dt.Rows(0)(1).ToString)
+                End If
+                db_show()
+            End If
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try

@@ -110,28 +110,28 @@ Partial Public Class Form_DarkhastKharid2
                 Next
             End If
 
-                dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & salmaliText & "'  ", ClsFunction.DataType.DataTable)
-                If dt.Rows.Count > 0 Then
-                    t2.Text = Trim(dt.Rows(0)(0).ToString)
-                    th.Text = Trim(dt.Rows(0)("DateHavale").ToString)
-                    ' A handover date that does not convert from Shamsi falls back to the request
-                    ' date.
-                    If IsDate(ShamsiToMiladi(th.Text)) = False Then
-                        th.Text = Trim(dt.Rows(0)(0).ToString)
-                    End If
-                    TextBox10.Text = Trim(dt.Rows(0)(1).ToString)
-                    t7.Text = Trim(dt.Rows(0)(2).ToString)
-                    ' Code1D and Code2D are joined as text before Val. For example, "12" and "034"
-                    ' give 12034, and two empty parts give 0.
-                    t3.Text = Val(dt.Rows(0)(3).ToString.Trim & dt.Rows(0)(4).ToString.Trim)
-                    t5.Text = Val(dt.Rows(0)(5).ToString.Trim & dt.Rows(0)(6).ToString.Trim)
-                    TextBox1.Text = Trim(dt.Rows(0)(7).ToString)
-                    TextBox2.Text = Trim(dt.Rows(0)(8).ToString)
-                    ttt1.Text = Trim(dt.Rows(0)("foroshandeh").ToString)
-                    ttt2.Text = Trim(dt.Rows(0)("foroshandehadress").ToString)
-                    ' Rows are only shown when a header row exists for this code.
-                    db_show()
+            dt = objDbfunctions.FunQry("SELECT date,sabt,sharh as sharh,Code1D,Code2D,Code1M,Code2M,ShAndikator,DateAndikator,foroshandeh,foroshandehadress,DateHavale  FROM  Darkhastkharid1  where  code_g=" & Val(t1.Text) & " and salmali='" & salmaliText & "'  ", ClsFunction.DataType.DataTable)
+            If dt.Rows.Count > 0 Then
+                t2.Text = Trim(dt.Rows(0)(0).ToString)
+                th.Text = Trim(dt.Rows(0)("DateHavale").ToString)
+                ' A handover date that does not convert from Shamsi falls back to the request
+                ' date.
+                If IsDate(ShamsiToMiladi(th.Text)) = False Then
+                    th.Text = Trim(dt.Rows(0)(0).ToString)
                 End If
+                TextBox10.Text = Trim(dt.Rows(0)(1).ToString)
+                t7.Text = Trim(dt.Rows(0)(2).ToString)
+                ' Code1D and Code2D are joined as text before Val. For example, "12" and "034"
+                ' give 12034, and two empty parts give 0.
+                t3.Text = Val(dt.Rows(0)(3).ToString.Trim & dt.Rows(0)(4).ToString.Trim)
+                t5.Text = Val(dt.Rows(0)(5).ToString.Trim & dt.Rows(0)(6).ToString.Trim)
+                TextBox1.Text = Trim(dt.Rows(0)(7).ToString)
+                TextBox2.Text = Trim(dt.Rows(0)(8).ToString)
+                ttt1.Text = Trim(dt.Rows(0)("foroshandeh").ToString)
+                ttt2.Text = Trim(dt.Rows(0)("foroshandehadress").ToString)
+                ' Rows are only shown when a header row exists for this code.
+                db_show()
+            End If
         Catch ex As Exception
         End Try
 
