@@ -275,9 +275,6 @@ Partial Public Class Form_dafaterhesbdari_a
         If e.KeyCode = Keys.Up Then
             TextBox2.Focus()
         End If
-        If e.KeyCode = Keys.Down AndAlso IsDate(ShamsiToMiladi(tarikhta.Text)) Then
-            ComboBox1.Focus()
-        End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             If Not IsDate(ShamsiToMiladi(tarikhta.Text)) Then
                 Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
