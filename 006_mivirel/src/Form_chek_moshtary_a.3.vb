@@ -178,11 +178,10 @@ Partial Public Class Form_chek_moshtary_a
 
 
             If ds.Tables("factor_kh5").Rows.Count > 0 Then
-                ' sita is reset to "" for each row, so a status code outside 1..5 shows no
-                ' label.
-                Dim sita As String = ""
                 For i = 0 To ds.Tables("factor_kh5").Rows.Count - 1
-                    sita = ""
+                    ' sita starts as "" for each row, so a status code outside 1..5 shows no
+                    ' label.
+                    Dim sita As String = ""
                     v = Val(ds.Tables("factor_kh5").Rows(i).Item(23).ToString)
                     If v = 1 Then
                         sita = "نزد صندوق"
