@@ -69,7 +69,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
                 da.SelectCommand.CommandText = "SELECT code_chek FROM chek_bargashty where code_chek=" & Val(DataGridView3.Rows(gf).Cells(11).Value.ToString) & " and   salmali=@salmali"
                 da.SelectCommand.CommandType = CommandType.Text
             Catch ex As Exception
-
+                Continue For
             End Try
             Try
                 da.Fill(ds, "sanad1")
@@ -77,7 +77,7 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
 
                 If ds.Tables("sanad1").Rows.Count > 0 Then chek_nazde_sandog2 = False
             Catch ex As Exception
-                If da.SelectCommand.CommandText <> "" Then chek_nazde_sandog2 = False
+                chek_nazde_sandog2 = False
             End Try
             ds = Nothing
         Next
