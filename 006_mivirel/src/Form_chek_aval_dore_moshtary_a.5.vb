@@ -82,19 +82,23 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
             ds = Nothing
         Next
     End Function
+    ''' <summary>
+    ''' Regroups a typed date as 4/2/2 for the date columns of DataGridView1 and DataGridView2.
+    ''' Typed digits are regrouped, so 12345678 becomes 1234/56/78; with slashes, each part is
+    ''' padded, so 1402/1/5 becomes 1402/01/05.
+    ''' </summary>
+    Private Function pad_date(ByVal d As String) As String
+        Dim p() As String = d.Split("/"c)
+        If p.Length = 3 Then
+            Return Format(Val(p(0)), "0000") & "/" & Format(Val(p(1)), "00") & "/" & Format(Val(p(2)), "00")
+        End If
+        Return Format(Val(Replace(d, "/", "")), "####/##/##")
+    End Function
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' Columns 3 and 4 hold dates. Typed digits are regrouped as 4/2/2, so 12345678 becomes
-        ' 1234/56/78; with slashes, each part is padded, so 1402/1/5 becomes 1402/01/05.
+        ' Columns 3 and 4 hold dates; a cleared cell stays empty.
         If DataGridView1.CurrentCell.ColumnIndex = 3 Or DataGridView1.CurrentCell.ColumnIndex = 4 Then
             Dim d As String = Trim(Convert.ToString(DataGridView1.CurrentCell.Value))
-            If d <> "" Then
-                Dim p() As String = d.Split("/"c)
-                If p.Length = 3 Then
-                    DataGridView1.CurrentCell.Value = Format(Val(p(0)), "0000") & "/" & Format(Val(p(1)), "00") & "/" & Format(Val(p(2)), "00")
-                Else
-                    DataGridView1.CurrentCell.Value = Format(Val(Replace(d, "/", "")), "####/##/##")
-                End If
-            End If
+            If d <> "" Then DataGridView1.CurrentCell.Value = pad_date(d)
         End If
         DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
         ' i is 0 when the edit is on the grid's last row, otherwise 1.

@@ -485,17 +485,10 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
         End Try
 
         If DataGridView2.CurrentCell.ColumnIndex = 3 Or DataGridView2.CurrentCell.ColumnIndex = 4 Then
-            ' Typed digits are regrouped as 4/2/2; with slashes, each part is padded to 4/2/2. For example, 12345678
-            ' and 1234/56/78 both end up as "1234/56/78".
+            ' pad_date regroups the date as 4/2/2. For example, 12345678 and 1234/56/78 both end
+            ' up as "1234/56/78". A cleared cell stays empty.
             Dim d As String = Trim(Convert.ToString(DataGridView2.CurrentCell.Value))
-            If d <> "" Then
-                Dim p() As String = d.Split("/"c)
-                If p.Length = 3 Then
-                    DataGridView2.CurrentCell.Value = Format(Val(p(0)), "0000") & "/" & Format(Val(p(1)), "00") & "/" & Format(Val(p(2)), "00")
-                Else
-                    DataGridView2.CurrentCell.Value = Format(Val(Replace(d, "/", "")), "####/##/##")
-                End If
-            End If
+            If d <> "" Then DataGridView2.CurrentCell.Value = pad_date(d)
         End If
         DataGridView2.RowsDefaultCellStyle.SelectionBackColor = Color.White
         ' i1 records whether the edited cell is in the grid's last row (0) or in an earlier row
