@@ -76,8 +76,8 @@ Partial Public Class Form_bastan_hasab_a
                     dtabs.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     dtabs.Parameters.AddWithValue("@code_s", code_s)
                     ' The voucher number is shown before any insert runs. If an insert then fails,
-                    ' the box is cleared again, because the guard above reads
-                    ' this box.
+                    ' the inserts are rolled back and the box is cleared again, so the guard above,
+                    ' which reads this box, lets the closing be posted again.
                     TextBox10.Text = code_s
                     If code_s = 1 Then
                         dtabs.Parameters.AddWithValue("@date", Trim(TextBox12.Text))
