@@ -302,11 +302,10 @@ Partial Public Class Form_daryaft_a
         Next
 
         ' The loop runs Int(len/3 + 0.99) times, which is ceil(len/3) for these lengths, capped at
-        ' four. It reads
-        ' the 3-digit groups at positions 10, 7, 4 and 1, that is thousands, millions, billions
-        ' and trillions. The units group at 13–15 is never read, so callers add the last three
-        ' digits through Three. Example: 1250000 pads to 000000001250000, giving thousands = 250,
-        ' millions = 1 and billions = 0.
+        ' four. It reads the 3-digit groups at positions 10, 7, 4 and 1, that is thousands,
+        ' millions, billions and trillions. The units group at 13–15 is never read, so callers add
+        ' the last three digits through Three. Example: 1250000 pads to 000000001250000, giving
+        ' thousands = 250, millions = 1 and billions = 0.
         For i = 1 To Math.Min(4, Int(lenght / 3 + 0.99))
 
             adadha(4 - i + 1) = Val(Mid(adad1, 3 * (4 - i) + 1, 3))
