@@ -210,8 +210,7 @@ Partial Public Class Form_daryaft_a
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         ' Commas are stripped and the text is formatted again, so 1234567 shows as "1,234,567". A
-        ' zero value shows as an empty box, and a fraction is rounded away. TextBox12 is left as
-        ' typed while it holds a ".".
+        ' zero value shows as an empty box, and a fraction is rounded away.
         Me.TextBox4.Text = Format(Val(Replace(Me.TextBox4.Text, ",", "")), "###,###,###,###,###,###")
         ' Setting Text moves the caret to the start, so it is put back at the end to keep typing.
         Me.TextBox4.SelectionStart = Len(Me.TextBox4.Text)
@@ -223,6 +222,8 @@ Partial Public Class Form_daryaft_a
     End Sub
 
     Private Sub TextBox12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12.TextChanged
+        ' Unlike the other amount boxes, TextBox12 is left as typed while it holds a ".", so a
+        ' fraction can be typed in.
         If InStr(Me.TextBox12.Text, ".") > 0 Then Exit Sub
         Me.TextBox12.Text = Format(Val(Replace(Me.TextBox12.Text, ",", "")), "###,###,###,###,###,###")
         Me.TextBox12.SelectionStart = Len(Me.TextBox12.Text)
