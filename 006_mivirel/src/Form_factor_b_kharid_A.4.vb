@@ -199,21 +199,8 @@ Partial Public Class Form_factor_b_kharid_A
             DataGridView1.CurrentCell.Value = 0
             DataGridView1.CurrentRow.Cells(8).Value = 0
             DataGridView1.CurrentRow.Cells(9).Value = 0
-            sabt2()
-            da = New SqlClient.SqlDataAdapter
-            ds = New DataSet
-            da.SelectCommand = New SqlClient.SqlCommand
-            da.SelectCommand.Connection = Form_voroda.con
-            da.SelectCommand.CommandText = "SELECT sum(tadad),sum(mablag_k) FROM  factor_b_kharid2 where code_f_b=@code_f_b and salmali=@salmali"
-            da.SelectCommand.Parameters.AddWithValue("@code_f_b", TextBox1.Text)
-            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
-            da.SelectCommand.CommandType = CommandType.Text
-            da.Fill(ds, "factor_kh92")
-            If ds.Tables("factor_kh92").Rows.Count > 0 Then
-                TextBox5.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(0).ToString)
-                TextBox4.Text = Val(ds.Tables("factor_kh92").Rows(0).Item(1).ToString)
-            End If
-            ds = Nothing
+            ' CellValueChanged has saved the zeroed line and summed TextBox5 and TextBox4 again;
+            ' the discount and the header follow the new total.
             TextBox10.Text = Val(Replace(TextBox4.Text, ",", "")) * Val(TextBox12.Text) / 100
             sabt1()
             j = DataGridView1.CurrentCell.RowIndex
