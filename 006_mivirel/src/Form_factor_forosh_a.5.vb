@@ -181,31 +181,26 @@ Partial Public Class Form_factor_forosh_a
     End Sub
     ''' <summary>
     ''' Returns 2 if factor_b_forosh2 has a row for this invoice number and fiscal year, and 1 if it
-    ''' has none. The query does not use rowIndex, so every pass gives the same answer. An empty
-    ''' grid still runs the query once.
+    ''' has none. The grid is not consulted, so the query runs once, even for an empty grid.
     ''' </summary>
     Private Function shariyed() As Integer
         Dim val As Integer = 0
-        For rowIndex As Integer = 0 To Math.Max(0, Me.DataGridView1.Rows.Count - 1)
+        Dim da3 As New SqlDataAdapter
+        Dim ds3 As New DataSet
+        da3.SelectCommand = New SqlCommand
 
-            Dim da3 As New SqlDataAdapter
-            Dim ds3 As New DataSet
-            da3.SelectCommand = New SqlCommand
-
-            da3.SelectCommand.Connection = Form_voroda.con
-            da3.SelectCommand.CommandText = " SELECT  code_f from factor_b_forosh2 where code_f=@code_f and  salmali=@salmali "
-            da3.SelectCommand.Parameters.AddWithValue("@code_f", Trim(TextBox1.Text))
-            da3.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
-            da3.SelectCommand.CommandType = CommandType.Text
-            da3.Fill(ds3, "anbar")
-            If ds3.Tables("anbar").Rows.Count > 0 Then
-                val = 2
-                Exit For
-            Else
-                val = 1
-                ds3 = Nothing
-            End If
-        Next
+        da3.SelectCommand.Connection = Form_voroda.con
+        da3.SelectCommand.CommandText = " SELECT  code_f from factor_b_forosh2 where code_f=@code_f and  salmali=@salmali "
+        da3.SelectCommand.Parameters.AddWithValue("@code_f", Trim(TextBox1.Text))
+        da3.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
+        da3.SelectCommand.CommandType = CommandType.Text
+        da3.Fill(ds3, "anbar")
+        If ds3.Tables("anbar").Rows.Count > 0 Then
+            val = 2
+        Else
+            val = 1
+            ds3 = Nothing
+        End If
         Return val
     End Function
     Private Sub del()
