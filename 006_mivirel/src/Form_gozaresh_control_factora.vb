@@ -50,6 +50,16 @@ Public Class Form_gozaresh_control_factora
         cmd.Parameters.AddWithValue("@date2", Trim(Form_control_AnbarAmval.TextBox4.Text))
     End Sub
     ''' <summary>
+    ''' First number of a missing-number scan: a number range is scanned from its lower bound (1
+    ''' when it is blank); a date range from its lowest slip in anbar2, since lower numbers belong
+    ''' to other dates (1 when it holds no slip).
+    ''' </summary>
+    Private Function first_code(ByVal ds As DataSet) As Integer
+        If Form_control_AnbarAmval.RadioButton1.Checked = True Then Return Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
+        If ds.Tables("anbar2").Rows.Count > 0 Then Return Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
+        Return 1
+    End Function
+    ''' <summary>
     ''' Receipts report (g_anbar1/g_anbar2, noe='a', filtered by salmali). Each ticked check on the
     ''' control form fills its own grid column from row 0 down, so a grid row is not one record.
     ''' Column 0 holds a missing number, column 1 a flagged slip, and columns 2 and 3 a zero-amount
@@ -116,18 +126,11 @@ Public Class Form_gozaresh_control_factora
             End If
 
 
-            Dim ff As Integer = 1
             Dim maxs As Integer
             ' An aggregate query always returns one row. With no slips in range the max is NULL,
             ' its text is empty, Val gives 0, and the scan does not run.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            ' A number range is scanned from its lower bound (1 when it is blank); a date range
-            ' from its lowest slip, since lower numbers belong to other dates.
-            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
-                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
-            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
-                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
-            End If
+            Dim ff As Integer = first_code(ds)
             ' Counts from there up to the highest slip number found. Example: codes 1, 2, 4, 7 give
             ' max 7. Numbers 1 and 2 match and move the cursor, 3 is listed, 4 matches, 5 and 6
             ' are listed, and 7 matches.
@@ -305,15 +308,10 @@ Public Class Form_gozaresh_control_factora
 
             End If
 
-            Dim ff As Integer = 1
             Dim maxs As Integer
             ' As in data_show1, a NULL max (nothing in range) becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
-                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
-            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
-                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
-            End If
+            Dim ff As Integer = first_code(ds)
             ' Same single-cursor scan, which relies on the code_h list staying ordered ascending.
             For rez As Integer = ff To maxs
 
@@ -472,15 +470,10 @@ Public Class Form_gozaresh_control_factora
 
             End If
 
-            Dim ff As Integer = 1
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
-                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
-            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
-                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
-            End If
+            Dim ff As Integer = first_code(ds)
             For rez As Integer = ff To maxs
 
                 If rez = Val(ds.Tables("anbar2").Rows(forosh).Item(0).ToString) Then
@@ -640,15 +633,10 @@ Public Class Form_gozaresh_control_factora
             End If
 
 
-            Dim ff As Integer = 1
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            If Form_control_AnbarAmval.RadioButton1.Checked = True Then
-                ff = Math.Max(1, Val(Form_control_AnbarAmval.TextBox1.Text))
-            ElseIf ds.Tables("anbar2").Rows.Count > 0 Then
-                ff = Val(ds.Tables("anbar2").Rows(0).Item(0).ToString)
-            End If
+            Dim ff As Integer = first_code(ds)
             ' Single-cursor scan, which relies on the code_h list being sorted ascending.
             For rez As Integer = ff To maxs
 
