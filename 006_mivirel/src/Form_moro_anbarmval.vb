@@ -597,7 +597,6 @@ Public Class Form_moro_anbarmval
 
 
             exc.Visible = True
-            Thread.CurrentThread.CurrentCulture = ci
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
