@@ -233,33 +233,33 @@ Public Class Form_list_groha
         If DataGridView1.DisplayedRowCount(True) > 0 Then
 
             If noe < 1 Or noe > 4 Then
-            If Form_gozaresh_factora.Visible = False Then
-                Form_tarif_kala_a.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-                Form_tarif_kala_a.TextBox4.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
+                If Form_gozaresh_factora.Visible = False Then
+                    Form_tarif_kala_a.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
+                    Form_tarif_kala_a.TextBox4.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
 
 
-                Form_tarif_kala_a.ActiveControl = Form_tarif_kala_a.TextBox6
-                Form_tarif_kala_a.TextBox6.SelectionStart = Len(Form_tarif_kala_a.TextBox6.Text)
-                ' Only the double-click path calls db_show; Enter fills the same fields without
-                ' it.
-                Form_tarif_kala_a.db_show()
-                Me.Close()
+                    Form_tarif_kala_a.ActiveControl = Form_tarif_kala_a.TextBox6
+                    Form_tarif_kala_a.TextBox6.SelectionStart = Len(Form_tarif_kala_a.TextBox6.Text)
+                    ' Only the double-click path calls db_show; Enter fills the same fields without
+                    ' it.
+                    Form_tarif_kala_a.db_show()
+                    Me.Close()
 
-            Else
-                If Form_gozaresh_factora.groh = 1 Then
-                    Form_gozaresh_factora.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-                End If
-                If Form_gozaresh_factora.groh = 2 Then
-                    Form_gozaresh_factora.TextBox7.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-                End If
-                If Form_gozaresh_factora.groh = 3 Then
-                    Form_gozaresh_factora.TextBox36.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-                End If
-                If Form_gozaresh_factora.groh = 4 Then
-                    Form_gozaresh_factora.TextBox34.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-                End If
+                Else
+                    If Form_gozaresh_factora.groh = 1 Then
+                        Form_gozaresh_factora.TextBox5.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
+                    End If
+                    If Form_gozaresh_factora.groh = 2 Then
+                        Form_gozaresh_factora.TextBox7.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
+                    End If
+                    If Form_gozaresh_factora.groh = 3 Then
+                        Form_gozaresh_factora.TextBox36.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
+                    End If
+                    If Form_gozaresh_factora.groh = 4 Then
+                        Form_gozaresh_factora.TextBox34.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
+                    End If
 
-            End If
+                End If
             End If
             ' The goods or invoice fields above are filled only when noe names no report field, so
             ' a double-click fills one target.
