@@ -79,8 +79,8 @@ Public Class ChequeBookTests
         Assert.Equal(1, CInt(Sql("select count(*) from dasta_chek where salmali=@p0 and code_b='5' and code_d=1", CInt(Year))))
         Assert.Contains(seen, Function(m) m.Contains("قبلا استفاده شده است"))
     End Sub
-    <Fact>
-    Public Sub ABouncedChequeWithNoReceiverAndBankZeroGoesBackToTheCashBox()
+    ''' <summary>A new fiscal year (its falag_form row from the sal_mali trigger) with empty cheque registers, as in the first test.</summary>
+    Private Shared Sub NewYear()
         Connect()
         Sql("delete from falag_form where salmali=@p0", CInt(Year))
         Sql("delete from sal_mali where code=@p0", CInt(Year))
@@ -88,121 +88,73 @@ Public Class ChequeBookTests
         For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
             Sql("delete from " & register & " where salmali=@p0", CInt(Year))
         Next
+    End Sub
+
+    ''' <summary>Opens the book from the due-cheques reminder's button and works it with steps, its messages answered.</summary>
+    Private Shared Sub InTheBook(steps As Action(Of Form_chek_moshtary_a))
+        Dim t = Answer()
+        Try
+            Within(Of Form_chek_moshtary_a)(Sub() Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty), steps)
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ABouncedChequeWithNoReceiverAndBankZeroGoesBackToTheCashBox()
+        NewYear()
         ' A bounced cheque of customer 12, given to no one (no receiver code) and with bank code 0.
         Sql("insert into chek_bargashty (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_bank, code_chek) values (@p0, 1, 1800000, '556677', '1402/07/01', '1402/05/10', '3322', @p1, '12', @p2, '0', 7)", CInt(Year), "ملت", "حسن رضایی")
-        Dim failure As Exception = Nothing
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                               If f Is Nothing Then Return
-                               t.Stop()
-                               Dim answers = Answer()
-                               Try
-                                   ' The bounced tab: loaded, the cheque ticked, then its button to take the ticked cheques back.
-                                   Run(f, "Button50_Click", Nothing, EventArgs.Empty)
-                                   Dim g5 = CType(Member(f, "DataGridView5"), DataGridView)
-                                   g5.Rows(0).Cells(7).Value = True
-                                   Run(f, "Button41_Click", Nothing, EventArgs.Empty)
-                               Catch ex As Exception
-                                   failure = ex
-                               Finally
-                                   answers.Stop()
-                                   f.Close()
-                               End Try
-                           End Sub
-        t.Start()
-        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        InTheBook(Sub(f)
+                      ' The bounced tab: loaded, the cheque ticked, then its button to take the ticked cheques back.
+                      Run(f, "Button50_Click", Nothing, EventArgs.Empty)
+                      CType(Member(f, "DataGridView5"), DataGridView).Rows(0).Cells(7).Value = True
+                      Run(f, "Button41_Click", Nothing, EventArgs.Empty)
+                  End Sub)
         Assert.Equal(1, CInt(Sql("select count(*) from chek_nazde_sandog where salmali=@p0 and code_chek=7 and sh_chek='556677' and mablag=1800000", CInt(Year))))
         Assert.Equal(0, CInt(Sql("select count(*) from chek_bargashty where salmali=@p0 and code_chek=7", CInt(Year))))
     End Sub
     <Fact>
     Public Sub CollectedChequesPrintedFromZeroToAnAmountLeaveOutLargerCheques()
-        Connect()
-        Sql("delete from falag_form where salmali=@p0", CInt(Year))
-        Sql("delete from sal_mali where code=@p0", CInt(Year))
-        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
-        For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
-            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
-        Next
+        NewYear()
         ' Two cheques awaiting collection: 500,000 and 2,500,000.
         For Each leaf In {({1, 500000}), ({2, 2500000})}
             Sql("insert into chek_vosoly_moshtary (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_chek) values (@p0, @p1, @p2, @p3, '1402/06/10', '1402/05/01', '4455', @p4, '12', @p5, @p1)", CInt(Year), leaf(0), leaf(1), "88" & leaf(0), "ملی", "حسن رضایی")
         Next
-        Dim failure As Exception = Nothing, rows As DataTable = Nothing
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                               If f Is Nothing Then Return
-                               t.Stop()
-                               Dim answers = Answer()
-                               Try
-                                   ' The collection tab, its filter's amount from 0 to 1,000,000, then Print.
-                                   CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem4"), DevComponents.DotNetBar.TabItem)
-                                   Dim filter = DefaultForm("Form_filter_check_vo_ma")
-                                   Run(filter, "hasf")
-                                   SetText(filter, "TextBox5", "0")
-                                   SetText(filter, "TextBox33", "1000000")
-                                   Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"),
-                                       Sub(g)
-                                           rows = PrintedRows(g)
-                                       End Sub)
-                               Catch ex As Exception
-                                   failure = ex
-                               Finally
-                                   answers.Stop()
-                                   f.Close()
-                               End Try
-                           End Sub
-        t.Start()
-        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Dim rows As DataTable = Nothing
+        InTheBook(Sub(f)
+                      ' The collection tab, its filter's amount from 0 to 1,000,000, then Print.
+                      CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem4"), DevComponents.DotNetBar.TabItem)
+                      Dim filter = DefaultForm("Form_filter_check_vo_ma")
+                      Run(filter, "hasf")
+                      SetText(filter, "TextBox5", "0")
+                      SetText(filter, "TextBox33", "1000000")
+                      Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) rows = PrintedRows(g))
+                  End Sub)
         Assert.Equal({"500000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) Trim(r("mablag") & "")).ToArray())
     End Sub
     <Fact>
     Public Sub AfterAPrintTheAllChequesTabStillListsTheChequesWhenTheBookReloads()
-        Connect()
-        Sql("delete from falag_form where salmali=@p0", CInt(Year))
-        Sql("delete from sal_mali where code=@p0", CInt(Year))
-        Sql("insert into sal_mali (code, name, shoro, payan) values (@p0, '1402', '1402/01/01', '1402/12/29')", CInt(Year))
-        For Each register In {"chek_nazde_sandog", "chek_nazde_bank", "chek_vagozarshode_moshtary", "chek_vosoly_moshtary", "chek_bargashty"}
-            Sql("delete from " & register & " where salmali=@p0", CInt(Year))
-        Next
+        NewYear()
         ' A bounced cheque of customer 12, given to no one, as in the test above.
         Sql("insert into chek_bargashty (salmali, r, mablag, sh_chek, date_chek, date_daryaft, sh_jari, name_bang, code_pay, name_pay, code_bank, code_chek) values (@p0, 1, 1800000, '556677', '1402/07/01', '1402/05/10', '3322', @p1, '12', @p2, '0', 7)", CInt(Year), "ملت", "حسن رضایی")
-        Dim failure As Exception = Nothing, all As New List(Of Object)
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.OfType(Of Form_chek_moshtary_a)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                               If f Is Nothing Then Return
-                               t.Stop()
-                               Dim answers = Answer()
-                               Try
-                                   ' The bounced tab printed with its filter's amount from 0 to 2,000,000.
-                                   CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem5"), DevComponents.DotNetBar.TabItem)
-                                   Dim filter = DefaultForm("Form_filter_check_b_m_a")
-                                   Run(filter, "hasf")
-                                   SetText(filter, "TextBox5", "0")
-                                   SetText(filter, "TextBox33", "2000000")
-                                   Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) PrintedRows(g))
-                                   ' Then the cheque is taken back to the cash box, which reloads every tab.
-                                   Run(f, "Button50_Click", Nothing, EventArgs.Empty)
-                                   CType(Member(f, "DataGridView5"), DataGridView).Rows(0).Cells(7).Value = True
-                                   Run(f, "Button41_Click", Nothing, EventArgs.Empty)
-                                   Dim g6 = CType(Member(f, "DataGridView6"), DataGridView)
-                                   For Each r As DataGridViewRow In g6.Rows
-                                       all.Add(r.Cells(3).Value)
-                                   Next
-                               Catch ex As Exception
-                                   failure = ex
-                               Finally
-                                   answers.Stop()
-                                   f.Close()
-                               End Try
-                           End Sub
-        t.Start()
-        Run(DefaultForm("Form_sarreside_ch_ma"), "Button1_Click", Nothing, EventArgs.Empty)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Dim all As New List(Of Object)
+        InTheBook(Sub(f)
+                      ' The bounced tab printed with its filter's amount from 0 to 2,000,000.
+                      CType(Member(f, "TabControl1"), DevComponents.DotNetBar.TabControl).SelectedTab = CType(Member(f, "TabItem5"), DevComponents.DotNetBar.TabItem)
+                      Dim filter = DefaultForm("Form_filter_check_b_m_a")
+                      Run(filter, "hasf")
+                      SetText(filter, "TextBox5", "0")
+                      SetText(filter, "TextBox33", "2000000")
+                      Within(Of Form_gozaresh)(Sub() Click(f, "PrintToolStripButton"), Sub(g) PrintedRows(g))
+                      ' Then the cheque is taken back to the cash box, which reloads every tab.
+                      Run(f, "Button50_Click", Nothing, EventArgs.Empty)
+                      CType(Member(f, "DataGridView5"), DataGridView).Rows(0).Cells(7).Value = True
+                      Run(f, "Button41_Click", Nothing, EventArgs.Empty)
+                      For Each r As DataGridViewRow In CType(Member(f, "DataGridView6"), DataGridView).Rows
+                          all.Add(r.Cells(3).Value)
+                      Next
+                  End Sub)
         Assert.Equal({CObj("556677")}, all.ToArray())
     End Sub
 End Class
