@@ -53,6 +53,7 @@ Partial Public Class Form_pardakhta
             Pmsgbox.ShowMessage(1, "لطفا مبلغ چک را  وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
         End If
         If DataGridView2.CurrentCell.ColumnIndex = 4 And Val(DataGridView2.CurrentRow.Cells(4).Value.ToString) = 0 Then
+            DataGridView2.CurrentRow.Cells(4).Value = 0
             j = DataGridView2.CurrentCell.RowIndex
             k = DataGridView2.CurrentCell.ColumnIndex
             Pmsgbox.ShowMessage(1, "لطفا شماره چک را  وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
@@ -387,7 +388,7 @@ Partial Public Class Form_pardakhta
                 sabt1()
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
 
             End Try
 
@@ -434,7 +435,7 @@ Partial Public Class Form_pardakhta
                 DataGridView2.CurrentCell = DataGridView2.Rows(DataGridView2.Rows.Count - 1).Cells(0)
 
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
             End Try
 
         End If
