@@ -86,9 +86,10 @@ Partial Public Class Form_pardakhta
                 DataGridView1.CurrentCell = Nothing
             Catch ex As System.Exception
             End Try
-            ' An exception stops the loop at that row. Rows already updated stay updated.
+            ' An exception skips only that row. The loop goes on with the next one.
             Dim i As Integer
             For i = 0 To DataGridView1.Rows.Count - 1
+              Try
                 Dim com2 As New SqlCommand
                 com2.Connection = Form_voroda.con
                 com2.CommandText = " update pardakht3 set entakhab=@entakhab  where code_p='" & Val(TextBox22.Text) & "' and salmali=@salmali and r='" & Val(DataGridView1.Rows(i).Cells(0).Value) & "'"
@@ -97,6 +98,8 @@ Partial Public Class Form_pardakhta
                 Dim cl As Boolean = DataGridView1.Rows(i).Cells(8).Value
                 com2.Parameters.AddWithValue("@entakhab", DataGridView1.Rows(i).Cells(8).Value)
                 com2.ExecuteNonQuery()
+              Catch ex As System.Exception
+              End Try
             Next
         Catch ex As System.Exception
         End Try
@@ -264,7 +267,10 @@ Partial Public Class Form_pardakhta
     ''' </summary>
     Private Sub TextBox13_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox13.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If Trim(TextBox1.Text) = "" Then TextBox1.Text = max_code()
+            If Trim(TextBox1.Text) = "" Then
+                TextBox1.Text = max_code()
+                If Trim(TextBox22.Text) = "" Then TextBox22.Text = TextBox1.Text
+            End If
             If Trim(TextBox1.Text) <> Trim(TextBox22.Text) Then
                 Pmsgbox.ShowMessage(1, " کد شماره " & TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
@@ -310,7 +316,7 @@ Partial Public Class Form_pardakhta
         If e.KeyCode = Keys.Space Then
             If Trim(TextBox1.Text) = "" And Trim(TextBox6.Text) <> "" Then
                 TextBox1.Text = max_code()
-                TextBox22.Text = max_code()
+                TextBox22.Text = TextBox1.Text
                 insert()
             End If
             sabt1()
@@ -321,7 +327,7 @@ Partial Public Class Form_pardakhta
         ' Same allocation as the Space key, without marking cheques.
         If Trim(TextBox1.Text) = "" And Trim(TextBox6.Text) <> "" Then
             TextBox1.Text = max_code()
-            TextBox22.Text = max_code()
+            TextBox22.Text = TextBox1.Text
             insert()
         End If
         sabt1()
@@ -330,7 +336,7 @@ Partial Public Class Form_pardakhta
     Private Sub CheckBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If Trim(TextBox1.Text) = "" And Trim(TextBox6.Text) <> "" Then
             TextBox1.Text = max_code()
-            TextBox22.Text = max_code()
+            TextBox22.Text = TextBox1.Text
             insert()
         End If
         sabt1()
@@ -378,7 +384,7 @@ Partial Public Class Form_pardakhta
 
     End Sub
     ''' <summary>
-    ''' Errors from the save and the date conversion are swallowed. sum_k still runs afterwards, so
+    ''' Errors from the save are swallowed. sum_k still runs afterwards, so
     ''' the totals refresh after every cell change.
     ''' </summary>
     Private Sub DataGridView2_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
@@ -386,11 +392,6 @@ Partial Public Class Form_pardakhta
             Try
                 sabt1()
 
-                If DataGridView2.CurrentCell.ColumnIndex = 5 Then
-
-                    DataGridView1.CurrentRow.Cells(5).Value = CDate(DataGridView1.CurrentRow.Cells(5).Value.ToString)
-
-                End If
             Catch ex As System.Exception
             End Try
             sum_k()
