@@ -227,13 +227,18 @@ Partial Public Class Form_pardakhta
         If e.KeyCode = Keys.F6 Then
             print()
         End If
-        ' Runs on every key release while a code is present. insert_a adds the pardakht1 row only
-        ' once for each code and fiscal year, so repeated calls just re-check that the row exists.
-        If Trim(TextBox1.Text) <> "" Then insert_a()
+        ' Runs on key release while a code is present, except for digit and Backspace keys that are
+        ' still editing the code. insert_a adds the pardakht1 row only once for each code and
+        ' fiscal year, so repeated calls just re-check that the row exists.
+        If Trim(TextBox1.Text) <> "" And Not (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) And Not (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9) And e.KeyCode <> Keys.Back Then insert_a()
         If IsNumeric(e.KeyCode) Then
             Me.ActiveControl = TextBox1
             TextBox1.SelectionStart = Len(TextBox1.Text)
         End If
+    End Sub
+
+    Private Sub TextBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Leave
+        If Trim(TextBox1.Text) <> "" Then insert_a()
     End Sub
 
     Private Sub DataGridView2_CellValueNeeded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles DataGridView2.CellValueNeeded
@@ -315,6 +320,9 @@ Partial Public Class Form_pardakhta
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rprt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rprt.Close()
+            rprt.Dispose()
         End If
     End Sub
 
