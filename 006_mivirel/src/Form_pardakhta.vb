@@ -44,7 +44,7 @@ Partial Public Class Form_pardakhta
 
             ' Starts as False, so an early exit, a refused prompt or any exception caught by the
             ' outer Try returns False. A missing sal_mali row makes Rows(0) throw, which also ends
-            ' here as False with no message.
+            ' here as False, with the error text shown.
             data = False
             If Not IsDate(ShamsiToMiladi(TextBox2.Text)) Then
                 Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -177,7 +177,7 @@ Partial Public Class Form_pardakhta
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Function
 
