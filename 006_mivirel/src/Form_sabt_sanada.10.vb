@@ -59,8 +59,11 @@ Partial Public Class Form_sabt_sanada
                 sh_sanad = 1
             End If
             Dim cm1, cm2, cm3, cm4, cm5, cm6, cm7, cm8, cm9, cm10, cm11, cm12, cm13 As SqlCommand
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             cm1 = New SqlCommand
             cm1.Connection = Form_voroda.con
+            cm1.Transaction = tr
             cm1.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)"
             ' Header and lines take the year from Form_main.TextBox5, while the lookups and the
             ' invoice update use codesalmali. Both must hold the same year, or the new voucher
@@ -72,9 +75,8 @@ Partial Public Class Form_sabt_sanada
             cm1.Parameters.AddWithValue("@taraz", False)
             cm1.Parameters.AddWithValue("@sabt", False)
             cm1.Parameters.AddWithValue("@sabt_gati", False)
-            ' The header goes in before any line, and no transaction spans the inserts. An
-            ' exception after this point leaves the header and whatever lines were already
-            ' written.
+            ' The header goes in before any line, and one transaction spans the inserts and the
+            ' invoice update. An exception after this point rolls all of them back.
             cm1.ExecuteNonQuery()
 
 
@@ -92,6 +94,7 @@ Partial Public Class Form_sabt_sanada
                         Dim cms2 As New SqlCommand
 
                         cms2.Connection = Form_voroda.con
+                        cms2.Transaction = tr
                         cms2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cms2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cms2.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -119,6 +122,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_factor_b_kharid_A.TextBox10.Text) <> "" Then
                         Dim cms5 As New SqlCommand
                         cms5.Connection = Form_voroda.con
+                        cms5.Transaction = tr
                         cms5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cms5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cms5.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -142,6 +146,7 @@ Partial Public Class Form_sabt_sanada
                     ' amount in mablag_bas.
                     Dim cms3 As New SqlCommand
                     cms3.Connection = Form_voroda.con
+                    cms3.Transaction = tr
                     cms3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cms3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cms3.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -161,6 +166,7 @@ Partial Public Class Form_sabt_sanada
                     Dim cms2 As New SqlCommand
 
                     cms2.Connection = Form_voroda.con
+                    cms2.Transaction = tr
                     cms2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cms2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cms2.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -183,6 +189,7 @@ Partial Public Class Form_sabt_sanada
 
                         Dim cms5 As New SqlCommand
                         cms5.Connection = Form_voroda.con
+                        cms5.Transaction = tr
                         cms5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cms5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cms5.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -203,6 +210,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cms3 As New SqlCommand
                     cms3.Connection = Form_voroda.con
+                    cms3.Transaction = tr
                     cms3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cms3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cms3.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -224,6 +232,7 @@ Partial Public Class Form_sabt_sanada
                         ' appear or neither does.
                         Dim cms6 As New SqlCommand
                         cms6.Connection = Form_voroda.con
+                        cms6.Transaction = tr
                         cms6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cms6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cms6.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -252,6 +261,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cms3 As New SqlCommand
                     cms3.Connection = Form_voroda.con
+                    cms3.Transaction = tr
                     cms3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cms3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cms3.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -272,6 +282,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cms6 As New SqlCommand
                     cms6.Connection = Form_voroda.con
+                    cms6.Transaction = tr
                     cms6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cms6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cms6.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -292,6 +303,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim cms5 As New SqlCommand
                 cms5.Connection = Form_voroda.con
+                cms5.Transaction = tr
                 cms5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 cms5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 cms5.Parameters.AddWithValue("@code_s", sh_sanad)
@@ -309,6 +321,7 @@ Partial Public Class Form_sabt_sanada
             End If
             Dim cm_f_b As New SqlCommand
             cm_f_b.Connection = Form_voroda.con
+            cm_f_b.Transaction = tr
             cm_f_b.CommandText = " update factor_b_kharid1 set sh_sanad=@sh_sanad where code_f_b=@code_f_b and salmali=@salmali"
             cm_f_b.CommandType = CommandType.Text
             cm_f_b.Parameters.AddWithValue("@sh_sanad", sh_sanad)
@@ -317,6 +330,12 @@ Partial Public Class Form_sabt_sanada
             cm_f_b.Parameters.AddWithValue("@code_f_b", Form_factor_b_kharid_A.TextBox1.Text)
             cm_f_b.Parameters.AddWithValue("@salmali", codesalmali)
             cm_f_b.ExecuteNonQuery()
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             ' The form shows the number just stored, so the invoice screen matches the saved
             ' voucher.
             Form_factor_b_kharid_A.TextBox9.Text = Val(sh_sanad)
