@@ -193,10 +193,9 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_ksvjash_1 As New SqlCommand
                         cmdinsert_ksvjash_1.Connection = Form_voroda.con
-                        ' This insert leaves code2 out of the column list, so that column gets the
-                        ' table default. The matching TextBox21 lines in the other layouts fill
-                        ' code2 from the fifth character onward.
-                        cmdinsert_ksvjash_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
+                        ' This insert lists code2 and, like the matching TextBox21 lines in the
+                        ' other layouts, fills it from the fourth character onward.
+                        cmdinsert_ksvjash_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@code_s", code_s)
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@r", 5)
@@ -205,6 +204,7 @@ Partial Public Class Form_sabt_sanada
                         ' become code, so "80312" gives code 803 and code_hasab 80312.
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@code_hasab", Val(Trim(Form_factor_forosh_a.TextBox21.Text)))
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@code", Val(Mid(Trim(Form_factor_forosh_a.TextBox21.Text), 1, 3)))
+                        cmdinsert_ksvjash_1.Parameters.AddWithValue("@code2", Val(Mid(Trim(Form_factor_forosh_a.TextBox21.Text), 4)))
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@sharh_artical", Form_factor_forosh_a.TextBox17.Text)
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@mablag_bad", 0)
                         cmdinsert_ksvjash_1.Parameters.AddWithValue("@mablag_bas", Val(Replace(Form_factor_forosh_a.TextBox24.Text, ",", "")))
@@ -447,8 +447,8 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cmdinsert_ksvjash_1 As New SqlCommand
                     cmdinsert_ksvjash_1.Connection = Form_voroda.con
-                    ' This version lists code2 and fills it from TextBox21, unlike the r 5 insert
-                    ' in the first layout.
+                    ' This version lists code2 and fills it from TextBox21, as the r 5 insert in
+                    ' the first layout does.
                     cmdinsert_ksvjash_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert_ksvjash_1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert_ksvjash_1.Parameters.AddWithValue("@code_s", code_s)
