@@ -95,9 +95,12 @@ Partial Public Class Form_sabt_sanada
             cmd122.Parameters.AddWithValue("@taraz", False)
             cmd122.Parameters.AddWithValue("@sabt", False)
             cmd122.Parameters.AddWithValue("@sabt_gati", False)
-            ' Each statement here and below commits on its own, with no transaction. An exception
-            ' after this point leaves the header and any lines already written in place, and the
-            ' invoice stays unlinked to the voucher.
+            ' The header, the lines and the invoice update below run in one transaction. An
+            ' exception after this point rolls them all back, so no part of the voucher is left
+            ' and the invoice stays unlinked.
+            Dim cmdtr As New SqlClient.SqlCommand("BEGIN TRANSACTION", Form_voroda.con)
+            cmdtr.ExecuteNonQuery()
+            Try
             cmd122.ExecuteNonQuery()
 
 
@@ -477,6 +480,14 @@ Partial Public Class Form_sabt_sanada
             cmdup.Parameters.AddWithValue("@code_f_b_f", Form_factor_b_forosh_a.TextBox1.Text)
             cmdup.Parameters.AddWithValue("@salmali", codesalmali)
             cmdup.ExecuteNonQuery()
+            cmdtr.CommandText = "COMMIT TRANSACTION"
+            cmdtr.ExecuteNonQuery()
+            Catch ex As Exception
+                cmdtr.CommandText = "IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION"
+                cmdtr.ExecuteNonQuery()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             Form_factor_b_forosh_a.TextBox9.Text = mx_sh_sanad
 
         End If
