@@ -32,6 +32,11 @@ Partial Public Class Form_sabt_sanada
             Exit Sub
         End If
 
+        If ds.Tables("pish_farz1").Rows.Count = 0 Then
+            Pmsgbox.ShowMessage(1, "!حساب پیش فرض برای سال مالی تعریف نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
+
         da.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali"
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "sanad11")
