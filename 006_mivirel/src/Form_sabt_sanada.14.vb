@@ -51,8 +51,12 @@ Partial Public Class Form_sabt_sanada
         com.Parameters.AddWithValue("@taraz", False)
         com.Parameters.AddWithValue("@sabt", False)
         com.Parameters.AddWithValue("@sabt_gati", False)
-        ' Each insert runs on its own. If a later statement throws, the header and any lines
-        ' already inserted remain.
+        ' All inserts and the daryaft1 update run in one transaction. If a later statement
+        ' throws, nothing written here remains.
+        Dim tran As SqlTransaction = Form_voroda.con.BeginTransaction()
+        com.Transaction = tran
+        da11.SelectCommand.Transaction = tran
+        Try
         com.ExecuteNonQuery()
         '---------------------------sanad2-------------------
         da11.SelectCommand.CommandText = "SELECT * FROM sabt_asnad "
@@ -77,6 +81,7 @@ Partial Public Class Form_sabt_sanada
             If Trim(Form_daryaft_a.TextBox12.Text) <> "" Then
                 Dim com31 As New SqlCommand
                 com31.Connection = Form_voroda.con
+                com31.Transaction = tran
                 com31.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 com31.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 com31.Parameters.AddWithValue("@code_s", code_s)
@@ -101,6 +106,7 @@ Partial Public Class Form_sabt_sanada
             ' values can have gaps.
             If Val(Replace(Form_daryaft_a.TextBox5.Text, ",", "")) > 0 Then
                 com32.Connection = Form_voroda.con
+                com32.Transaction = tran
                 com32.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 com32.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 com32.Parameters.AddWithValue("@code_s", code_s)
@@ -121,6 +127,7 @@ Partial Public Class Form_sabt_sanada
             'hesab moshtarayan adi
             Dim com4 As New SqlCommand
             com4.Connection = Form_voroda.con
+            com4.Transaction = tran
             com4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
             com4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
             com4.Parameters.AddWithValue("@code_s", code_s)
@@ -140,6 +147,7 @@ Partial Public Class Form_sabt_sanada
             If Trim(Form_daryaft_a.TextBox12.Text) <> "" Then
                 Dim com31 As New SqlCommand
                 com31.Connection = Form_voroda.con
+                com31.Transaction = tran
                 com31.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 com31.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 com31.Parameters.AddWithValue("@code_s", code_s)
@@ -163,8 +171,9 @@ Partial Public Class Form_sabt_sanada
             For i4 = "0" To ds11.Tables("daryaft2").Rows.Count - 1
 
                 Dim com32 As New SqlCommand
-                If Trim(ds11.Tables("daryaft2").Rows(i4).Item(0).ToString) > 0 Then
+                If Val(ds11.Tables("daryaft2").Rows(i4).Item(0).ToString) > 0 Then
                     com32.Connection = Form_voroda.con
+                    com32.Transaction = tran
                     com32.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     com32.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     com32.Parameters.AddWithValue("@code_s", code_s)
@@ -188,6 +197,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim com4 As New SqlCommand
                 com4.Connection = Form_voroda.con
+                com4.Transaction = tran
                 com4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 com4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 com4.Parameters.AddWithValue("@code_s", code_s)
@@ -215,6 +225,7 @@ Partial Public Class Form_sabt_sanada
                 ' each written cheque debit has a matching credit.
                 If Val(ds11.Tables("daryaft2").Rows(i3).Item(0).ToString) > 0 Then
                     com5.Connection = Form_voroda.con
+                    com5.Transaction = tran
                     com5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     com5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     com5.Parameters.AddWithValue("@code_s", code_s)
@@ -236,6 +247,7 @@ Partial Public Class Form_sabt_sanada
 
         Dim com1 As New SqlCommand
         com1.Connection = Form_voroda.con
+        com1.Transaction = tran
         ' This runs after all lines are written, so the payment points to a voucher whose lines
         ' exist.
         com1.CommandText = " update daryaft1 set sanad=@sanad where code_d=@code_d and salmali=@salmali"
@@ -244,6 +256,12 @@ Partial Public Class Form_sabt_sanada
         com1.Parameters.AddWithValue("@salmali", codesalmali)
         com1.Parameters.AddWithValue("@sanad", code_s)
         com1.ExecuteNonQuery()
+        tran.Commit()
+        Catch ex As Exception
+            tran.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
         Form_daryaft_a.TextBox10.Text = code_s
 
         ds11 = Nothing
