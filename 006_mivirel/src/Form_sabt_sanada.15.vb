@@ -38,8 +38,12 @@ Partial Public Class Form_sabt_sanada
             x_code_s = 1
         End If
 
+        Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+        a.SelectCommand.Transaction = tr
+        Try
         Dim tt3 As New SqlClient.SqlCommand
         tt3.Connection = Form_voroda.con
+        tt3.Transaction = tr
         tt3.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)"
         tt3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
         tt3.Parameters.AddWithValue("@code_s", x_code_s)
@@ -85,6 +89,7 @@ Partial Public Class Form_sabt_sanada
 
             Dim tt4 As New SqlClient.SqlCommand
             tt4.Connection = Form_voroda.con
+            tt4.Transaction = tr
             tt4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
             tt4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
             tt4.Parameters.AddWithValue("@code_s", x_code_s)
@@ -112,6 +117,7 @@ Partial Public Class Form_sabt_sanada
                 tt1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 tt1.Parameters.AddWithValue("@code_s", x_code_s)
                 tt1.Parameters.AddWithValue("@r", 2)
+                tt1.Transaction = tr
                 tt1.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_pardakhta.TextBox11.Text) & Trim(Form_pardakhta.TextBox8.Text)))
                 tt1.Parameters.AddWithValue("@code", Trim(Trim(Form_pardakhta.TextBox11.Text)))
                 tt1.Parameters.AddWithValue("@code2", Trim(Trim(Form_pardakhta.TextBox8.Text)))
@@ -131,6 +137,7 @@ Partial Public Class Form_sabt_sanada
                 tt1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 tt1.Parameters.AddWithValue("@code_s", x_code_s)
                 tt1.Parameters.AddWithValue("@r", 3)
+                tt1.Transaction = tr
                 tt1.Parameters.AddWithValue("@code_hasab", Trim("301" & Trim(dt.Tables("pish_farz1").Rows(0)(0))))
                 tt1.Parameters.AddWithValue("@code", 301)
                 tt1.Parameters.AddWithValue("@code2", Trim(dt.Tables("pish_farz1").Rows(0)(0)))
@@ -146,6 +153,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim tt5 As New SqlClient.SqlCommand
                 tt5.Connection = Form_voroda.con
+                tt5.Transaction = tr
                 tt5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 tt5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 tt5.Parameters.AddWithValue("@code_s", x_code_s)
@@ -167,6 +175,7 @@ Partial Public Class Form_sabt_sanada
             If Not Trim(Form_pardakhta.TextBox12.Text) = "" Then
                 Dim tt2 As New SqlClient.SqlCommand
                 tt2.Connection = Form_voroda.con
+                tt2.Transaction = tr
                 tt2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 tt2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 tt2.Parameters.AddWithValue("@code_s", x_code_s)
@@ -206,6 +215,7 @@ Partial Public Class Form_sabt_sanada
                     ' 1 pardakht3 row, this block gives r 2 and 3. The pardakht3 block gives 5,
                     ' the TextBox12 credit 7, the 301 credits 8 and 9, and the 104 credit 11.
                     ttc.Parameters.AddWithValue("@r", 2 + i1)
+                    ttc.Transaction = tr
                     ttc.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_pardakhta.TextBox9.Text) & Trim(Form_pardakhta.TextBox7.Text)))
                     ttc.Parameters.AddWithValue("@code", Trim(Trim(Form_pardakhta.TextBox9.Text)))
                     ttc.Parameters.AddWithValue("@code2", Trim(Trim(Form_pardakhta.TextBox7.Text)))
@@ -232,6 +242,7 @@ Partial Public Class Form_sabt_sanada
                     ' i1 is the full pardakht2 count here. Each block starts above the previous
                     ' block's last number, which keeps r unique within the voucher.
                     ttc.Parameters.AddWithValue("@r", 3 + i1 + (i))
+                    ttc.Transaction = tr
                     ttc.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_pardakhta.TextBox9.Text) & Trim(Form_pardakhta.TextBox7.Text)))
                     ttc.Parameters.AddWithValue("@code", Trim(Trim(Form_pardakhta.TextBox9.Text)))
                     ttc.Parameters.AddWithValue("@code2", Trim(Trim(Form_pardakhta.TextBox7.Text)))
@@ -253,6 +264,7 @@ Partial Public Class Form_sabt_sanada
                 ' i and i1 are both loop-end counts here. Changing the loop order or the counters'
                 ' reuse would change every later r.
                 tt1.Parameters.AddWithValue("@r", 4 + i + (i1))
+                tt1.Transaction = tr
                 tt1.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_pardakhta.TextBox11.Text) & Trim(Form_pardakhta.TextBox8.Text)))
                 tt1.Parameters.AddWithValue("@code", Trim(Trim(Form_pardakhta.TextBox11.Text)))
                 tt1.Parameters.AddWithValue("@code2", Trim(Trim(Form_pardakhta.TextBox8.Text)))
@@ -274,6 +286,7 @@ Partial Public Class Form_sabt_sanada
                     ttc.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ttc.Parameters.AddWithValue("@code_s", x_code_s)
                     ttc.Parameters.AddWithValue("@r", 5 + i + (i1) + (im))
+                    ttc.Transaction = tr
                     ttc.Parameters.AddWithValue("@code_hasab", Trim("301" & Trim(dt.Tables("pish_farz1").Rows(0)(0))))
                     ttc.Parameters.AddWithValue("@code", 301)
                     ttc.Parameters.AddWithValue("@code2", Trim(dt.Tables("pish_farz1").Rows(0)(0)))
@@ -296,6 +309,7 @@ Partial Public Class Form_sabt_sanada
                     ttc.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ttc.Parameters.AddWithValue("@code_s", x_code_s)
                     ttc.Parameters.AddWithValue("@r", 6 + i + (i1) + (im) + (im1))
+                    ttc.Transaction = tr
                     ttc.Parameters.AddWithValue("@code_hasab", Trim("104" & Trim(dt.Tables("pish_farz5").Rows(0)(0))))
                     ttc.Parameters.AddWithValue("@code", 104)
                     ttc.Parameters.AddWithValue("@code2", Trim(dt.Tables("pish_farz5").Rows(0)(0)))
@@ -314,6 +328,7 @@ Partial Public Class Form_sabt_sanada
         ' was blank and no sanad2 line was written.
         Dim ab As New SqlClient.SqlCommand
         ab.Connection = Form_voroda.con
+        ab.Transaction = tr
         ab.CommandText = " update pardakht1 set sanad=@sanad where code_p=@code_p and salmali=@salmali"
         ab.CommandType = CommandType.Text
 
@@ -321,6 +336,12 @@ Partial Public Class Form_sabt_sanada
         ab.Parameters.AddWithValue("@code_p", Trim(Form_pardakhta.TextBox1.Text))
         ab.Parameters.AddWithValue("@salmali", codesalmali & "")
         ab.ExecuteNonQuery()
+        tr.Commit()
+        Catch ex As Exception
+            tr.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
         ' Shows the new voucher number on the payment form.
         Form_pardakhta.TextBox10.Text = x_code_s
         dt = Nothing
