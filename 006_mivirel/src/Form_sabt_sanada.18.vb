@@ -44,6 +44,8 @@ Partial Public Class Form_sabt_sanada
             da.Fill(ds, "pish_farz2")
 
             Dim i, j As Integer
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
 
             For i = 0 To Form_chek_moshtary_a.DataGridView2.Rows.Count - 1
 
@@ -52,6 +54,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView2.Rows(i).Cells(7).Value = "true" Then
                     Dim cmd As New SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = _
                     "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
@@ -81,6 +84,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView2.Rows(j).Cells(7).Value = "true" Then
                     Dim cmd As New SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = _
                     "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
@@ -111,6 +115,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cmd As New SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = _
                     "insert into chek_vosoly_moshtary(salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,code_sandog,name_sandog,dryaft,sanad_daryaft,sanad_darjaryan,sanad_nagde,sanad_vosol,code_chek,code_bank,name_bank,code_k_b,code_m_b)" _
                     & "values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@code_sandog,@name_sandog,@dryaft,@sanad_daryaft,@sanad_darjaryan,@sanad_nagde,@sanad_vosol,@code_chek,@code_bank,@name_bank,@code_k_b,@code_m_b)"
@@ -144,6 +149,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim co As New SqlCommand
                     co.Connection = Form_voroda.con
+                    co.Transaction = tr
                     ' This delete runs right after the cheque's register insert, so a cheque
                     ' leaves the awaiting-at-bank list only once its collected record has been
                     ' written.
@@ -155,6 +161,12 @@ Partial Public Class Form_sabt_sanada
                 End If
             Next
 
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
 
             ds = Nothing
 
