@@ -42,12 +42,15 @@ Partial Public Class Form_sabt_sanada
             da2.Fill(dsA2, "pish_farz1")
             Dim i4, i5 As Integer
             n_daryaft = 0 : n_pardakht = 0
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             For i4 = 0 To Form_chek_sherkat_a.DataGridView1.Rows.Count - 1  'qabz chek haye vosoli
                 ' All three loops use the same column-7 test. This keeps each ticked cheque's
                 ' debit line, credit line and returned-cheque record in step.
                 If Form_chek_sherkat_a.DataGridView1.Rows(i4).Cells(7).Value = "true" Then
                     Dim cmd1 As New SqlCommand
                     cmd1.Connection = Form_voroda.con
+                    cmd1.Transaction = tr
                     cmd1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmd1.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -65,8 +68,8 @@ Partial Public Class Form_sabt_sanada
                     cmd1.Parameters.AddWithValue("@sh_atf", Trim(Form_chek_sherkat_a.DataGridView1.Rows(i4).Cells(2).Value.ToString))
                     cmd1.Parameters.AddWithValue("@noe_atf", "برگشت چک-خ")
                     cmd1.Parameters.AddWithValue("@code_chek", Val(Form_chek_sherkat_a.DataGridView1.Rows(i4).Cells(12).Value.ToString))
-                    ' Each insert runs on its own as soon as it is built. If a later statement
-                    ' fails, the rows already written stay in place.
+                    ' Each insert runs as soon as it is built, inside one transaction. If a later
+                    ' statement fails, the rows already written are rolled back.
                     cmd1.ExecuteNonQuery()
                 End If
             Next
@@ -74,6 +77,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_sherkat_a.DataGridView1.Rows(i5).Cells(7).Value = "true" Then
                     Dim cmd2 As New SqlCommand
                     cmd2.Connection = Form_voroda.con
+                    cmd2.Transaction = tr
                     cmd2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmd2.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -103,6 +107,7 @@ Partial Public Class Form_sabt_sanada
                     'برای چک جاری
                     Dim cmd3 As New SqlCommand
                     cmd3.Connection = Form_voroda.con
+                    cmd3.Transaction = tr
                     cmd3.CommandText = "insert into chek_bargashty_shercat (salmali,r,mablag,sh_chek,date_chek,date_pay,code_bank,name_bank,code_daryaft,name_daryaft,pay,sanad_pay,sanad_bargasht,code_chek,code_k_b,code_m_b)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_pay,@code_bank,@name_bank,@code_daryaft,@name_daryaft,@pay,@sanad_pay,@sanad_bargasht,@code_chek,@code_k_b,@code_m_b)"
                     cmd3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ' Returned-cheque rows are numbered from the yearly max(r) of
@@ -131,12 +136,19 @@ Partial Public Class Form_sabt_sanada
                     ' stays listed.
                     Dim cmd4 As New SqlCommand
                     cmd4.Connection = Form_voroda.con
+                    cmd4.Transaction = tr
                     cmd4.CommandText = " delete from chek_vosolnashode_shercat where code_chek='" & Val(Form_chek_sherkat_a.DataGridView1.Rows(i8).Cells(12).Value.ToString) & "' and salmali=@salmali"
                     cmd4.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                     cmd4.CommandType = CommandType.Text
                     cmd4.ExecuteNonQuery()
                 End If
             Next
+                tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
 
             dsA2 = Nothing
             Form_chek_sherkat_a.TextBox13.Clear()
