@@ -8,8 +8,8 @@ Partial Public Class Form_sabt_sanada
     ''' Writes the open sales invoice on Form_factor_forosh_a as lines of the voucher selected in
     ''' DataGridView2, whose first cell holds the voucher number code_s. Form_voroda.con must
     ''' already be open, because ExecuteNonQuery does not open it. Each insert runs as its own
-    ''' command. If one throws, the lines written before it stay in sanad2 and the invoice is left
-    ''' without a voucher number.
+    ''' command inside one transaction. If one throws, the lines written before it are rolled back
+    ''' and the invoice is left without a voucher number.
     ''' </summary>
     Private Sub sabt3()
 
@@ -60,6 +60,9 @@ Partial Public Class Form_sabt_sanada
             ' the same text form. The same date written with other separators or padding counts as
             ' a mismatch.
             If Trim(CType(ds_man_r.Tables("sanad1").Rows(0)(0), String)) = Trim(Form_factor_forosh_a.TextBox2.Text) Then
+                Dim cmdTr As New SqlCommand("BEGIN TRANSACTION", Form_voroda.con)
+                cmdTr.ExecuteNonQuery()
+                Try
 
                 ' When the box is clear, the debit goes to the customer account built from
                 ' TextBox6 and TextBox7. When it is checked, the debit goes to main account 101
@@ -144,8 +147,8 @@ Partial Public Class Form_sabt_sanada
                         End If
 
                         ' This line is written on every path. The 601 default sub-account must
-                        ' therefore exist, or Rows(0) throws here after the earlier lines are
-                        ' already stored.
+                        ' therefore exist, or Rows(0) throws here and the earlier lines are
+                        ' rolled back.
                         Dim cmd0 As New SqlCommand
                         cmd0.Connection = Form_voroda.con
                         cmd0.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
@@ -430,6 +433,14 @@ Partial Public Class Form_sabt_sanada
                 cmd4.Parameters.AddWithValue("@code_f_f", Form_factor_forosh_a.TextBox1.Text)
                 cmd4.Parameters.AddWithValue("@salmali", codesalmali)
                 cmd4.ExecuteNonQuery()
+                    cmdTr.CommandText = "COMMIT TRANSACTION"
+                    cmdTr.ExecuteNonQuery()
+                Catch ex As Exception
+                    cmdTr.CommandText = "IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION"
+                    cmdTr.ExecuteNonQuery()
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End Try
                 ' The stored column gets the raw cell text, while this box gets its Val form. With
                 ' a whole-number voucher, both show the same value.
                 Form_factor_forosh_a.TextBox9.Text = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
