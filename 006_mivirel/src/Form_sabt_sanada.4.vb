@@ -58,6 +58,11 @@ Partial Public Class Form_sabt_sanada
             ' The dates are compared as trimmed text, not as dates. Both sides must use the same
             ' format, or equal dates still fail the check.
             If Trim(ds.Tables("sanad1").Rows(0).Item(0).ToString) = Trim(Form_factor_b_forosh_a.TextBox2.Text) Then
+                ' The 602, 803 and 101 defaults are confirmed before any line is written.
+                If (Trim(Form_factor_b_forosh_a.TextBox10.Text) <> "" AndAlso ds.Tables("pish_farz1").Rows.Count = 0) OrElse (Trim(Form_factor_b_forosh_a.TextBox24.Text) <> "" AndAlso ds.Tables("pish_farz2").Rows.Count = 0) OrElse (Form_factor_b_forosh_a.CheckBox1.Checked AndAlso Val(Replace(Form_factor_b_forosh_a.TextBox11.Text, ",", "")) <> 0 AndAlso ds.Tables("pish_farz3").Rows.Count = 0) Then
+                    Pmsgbox.ShowMessage(1, "حساب پیش فرض برای این سال مالی تعریف نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
                 ' Three posting layouts follow: CheckBox1 unchecked with the sabt_asnad flag set,
                 ' CheckBox1 unchecked with the flag clear, and CheckBox1 checked.
                 If Form_factor_b_forosh_a.CheckBox1.Checked = False Then
