@@ -49,6 +49,9 @@ Partial Public Class Form_sabt_sanada
                 cmd5.Parameters.AddWithValue("@sh_atf", Form_havala_masraf_dakhalia.TextBox1.Text)
                 cmd5.Parameters.AddWithValue("@noe_atf", "ح.م.د")
 
+                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                cmd5.Transaction = tr
+                Try
                 cmd5.ExecuteNonQuery()
 
                 Dim cmd6 As New SqlCommand
@@ -68,6 +71,7 @@ Partial Public Class Form_sabt_sanada
                 cmd6.Parameters.AddWithValue("@sh_atf", Form_havala_masraf_dakhalia.TextBox1.Text)
                 cmd6.Parameters.AddWithValue("@noe_atf", "ح.م.د")
 
+                cmd6.Transaction = tr
                 cmd6.ExecuteNonQuery()
                 Dim cmd8 As New SqlCommand
                 cmd8.Connection = Form_voroda.con
@@ -77,7 +81,14 @@ Partial Public Class Form_sabt_sanada
                 cmd8.CommandType = CommandType.Text
                 cmd8.Parameters.AddWithValue("@sanad", DataGridView2.CurrentRow.Cells(0).Value.ToString())
                 cmd8.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+                cmd8.Transaction = tr
                 cmd8.ExecuteNonQuery()
+                tr.Commit()
+                Catch ex As Exception
+                    tr.Rollback()
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End Try
                 Form_havala_masraf_dakhalia.TextBox9.Text = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString())
             Else
                 Pmsgbox.ShowMessage(1, "تاریخ فاکتور با تاریخ سند برابر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
