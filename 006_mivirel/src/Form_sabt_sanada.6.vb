@@ -75,6 +75,8 @@ Partial Public Class Form_sabt_sanada
             ' form. Rows(0) requires a sanad1 header for the selected voucher; without one this
             ' line throws.
             If Trim(dsa.Tables("sanad1").Rows(0).Item(0)) = Trim(Form_daryaft_a.TextBox2.Text) Then
+                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                Try
 
 
                 ' The first row of sabt_asnad, column 3, picks the mode. True posts all cheques as
@@ -108,8 +110,9 @@ Partial Public Class Form_sabt_sanada
                         ' sh_atf carries the receipt number and noe_atf a fixed receipt label on
                         ' every line. These two fields tie the voucher lines back to this receipt.
                         cmd1.Parameters.AddWithValue("@noe_atf", "دریافت")
-                        ' Each insert runs on its own, with no shared transaction. If a later
-                        ' insert fails, the lines already written stay in sanad2.
+                        ' All inserts and the final update share one transaction. If a later
+                        ' insert fails, the lines already written are rolled back.
+                        cmd1.Transaction = tr
                         cmd1.ExecuteNonQuery()
                     End If
 
@@ -133,6 +136,7 @@ Partial Public Class Form_sabt_sanada
                         cmd.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
 
                         cmd.Parameters.AddWithValue("@mablag_bad", Trim(Replace(Form_daryaft_a.TextBox5.Text, ",", "")))
+                        cmd.Transaction = tr
 
                         cmd.Parameters.AddWithValue("@mablag_bas", 0)
                         cmd.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
@@ -157,6 +161,7 @@ Partial Public Class Form_sabt_sanada
                     cmd2.Parameters.AddWithValue("@mablag_bad", 0)
 
                     cmd2.Parameters.AddWithValue("@mablag_bas", Trim(Replace(Form_daryaft_a.TextBox4.Text, ",", "")))
+                    cmd2.Transaction = tr
 
 
                     cmd2.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
@@ -181,6 +186,7 @@ Partial Public Class Form_sabt_sanada
                         cmd1.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
 
                         cmd1.Parameters.AddWithValue("@mablag_bad", Val(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
+                        cmd1.Transaction = tr
 
                         cmd1.Parameters.AddWithValue("@mablag_bas", 0)
                         cmd1.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
@@ -211,6 +217,7 @@ Partial Public Class Form_sabt_sanada
 
 
                             cmd.Parameters.AddWithValue("@mablag_bad", Val(dsa.Tables("daryaft2").Rows(i).Item(0).ToString))
+                            cmd.Transaction = tr
 
                             cmd.Parameters.AddWithValue("@mablag_bas", 0)
                             cmd.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
@@ -242,6 +249,7 @@ Partial Public Class Form_sabt_sanada
                         cmd2.Parameters.AddWithValue("@mablag_bad", 0)
 
                         cmd2.Parameters.AddWithValue("@mablag_bas", Val(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
+                        cmd2.Transaction = tr
 
                         cmd2.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
                         cmd2.Parameters.AddWithValue("@noe_atf", "دریافت")
@@ -264,6 +272,7 @@ Partial Public Class Form_sabt_sanada
                             cmd.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                             cmd.Parameters.AddWithValue("@mablag_bad", 0)
                             cmd.Parameters.AddWithValue("@mablag_bas", Val(dsa.Tables("daryaft2").Rows(d).Item(0).ToString))
+                            cmd.Transaction = tr
                             cmd.Parameters.AddWithValue("@sh_atf", Form_daryaft_a.TextBox1.Text)
                             cmd.Parameters.AddWithValue("@noe_atf", "دریافت")
                             cmd.ExecuteNonQuery()
@@ -280,10 +289,17 @@ Partial Public Class Form_sabt_sanada
                              " and salmali=@salmali"
 
                 cmd5.CommandType = CommandType.Text
+                cmd5.Transaction = tr
                 cmd5.Parameters.AddWithValue("@sanad", DataGridView2.CurrentRow.Cells(0).Value.ToString)
                 cmd5.Parameters.AddWithValue("@code_d", Trim(Form_daryaft_a.TextBox1.Text))
                 cmd5.Parameters.AddWithValue("@salmali", [codesalmali])
                 cmd5.ExecuteNonQuery()
+                tr.Commit()
+                Catch ex As Exception
+                    tr.Rollback()
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End Try
                 ' The receipt form shows the voucher it was posted to.
                 Form_daryaft_a.TextBox10.Text = Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
             Else
