@@ -62,11 +62,13 @@ Partial Public Class Form_sabt_sanada
             h4 = 1
         End If
         'ثبت اصل سند----------------------------------
+        Using tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
         Dim modat As New SqlClient.SqlCommand
         ' ExecuteNonQuery needs Form_voroda.con to be open already. The Fill calls above open and
         ' close a closed connection on their own, so their success does not show the connection is
         ' open.
         modat.Connection = Form_voroda.con
+        modat.Transaction = tr
         modat.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)"
         ' Header and lines take salmali from Form_main.TextBox5, while max(code_s) and the invoice
         ' update filter by codesalmali. Both must hold the same value for h4 to continue the right
@@ -89,6 +91,7 @@ Partial Public Class Form_sabt_sanada
                 ' TextBox4 is the only debit, while TextBox11 and TextBox10 are the credits. The
                 ' lines balance only when those two add up to TextBox4.
                 modat1.Connection = Form_voroda.con
+                modat1.Transaction = tr
                 modat1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 modat1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 modat1.Parameters.AddWithValue("@code_s", h4)
@@ -112,6 +115,7 @@ Partial Public Class Form_sabt_sanada
                 If Val(Replace(Form_factor_kharid_a.TextBox11.Text, ",", "")) <> 0 Then
                     Dim moda2 As New SqlClient.SqlCommand
                     moda2.Connection = Form_voroda.con
+                    moda2.Transaction = tr
                     moda2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     moda2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     moda2.Parameters.AddWithValue("@code_s", h4)
@@ -135,6 +139,7 @@ Partial Public Class Form_sabt_sanada
                 If Trim(Form_factor_kharid_a.TextBox10.Text) <> "" Then
                     Dim mod3 As New SqlClient.SqlCommand
                     mod3.Connection = Form_voroda.con
+                    mod3.Transaction = tr
                     mod3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     mod3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     mod3.Parameters.AddWithValue("@code_s", h4)
@@ -156,6 +161,7 @@ Partial Public Class Form_sabt_sanada
                 ' and TextBox10 on the TextBox6/TextBox7 account. The credits are TextBox4 on that
                 ' account and TextBox10 on 702. With 1,000 and 200, each side totals 1,200.
                 moda4.Connection = Form_voroda.con
+                moda4.Transaction = tr
                 moda4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 moda4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 moda4.Parameters.AddWithValue("@code_s", h4)
@@ -172,6 +178,7 @@ Partial Public Class Form_sabt_sanada
                 If Trim(Form_factor_kharid_a.TextBox10.Text) <> "" Then
                     Dim moda5 As New SqlClient.SqlCommand
                     moda5.Connection = Form_voroda.con
+                    moda5.Transaction = tr
                     moda5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     moda5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     moda5.Parameters.AddWithValue("@code_s", h4)
@@ -188,6 +195,7 @@ Partial Public Class Form_sabt_sanada
                 End If
                 Dim moda6 As New SqlClient.SqlCommand
                 moda6.Connection = Form_voroda.con
+                moda6.Transaction = tr
                 moda6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 moda6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 moda6.Parameters.AddWithValue("@code_s", h4)
@@ -204,6 +212,7 @@ Partial Public Class Form_sabt_sanada
                 If Trim(Form_factor_kharid_a.TextBox10.Text) <> "" Then
                     Dim moda10 As New SqlClient.SqlCommand
                     moda10.Connection = Form_voroda.con
+                    moda10.Transaction = tr
                     moda10.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     moda10.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     moda10.Parameters.AddWithValue("@code_s", h4)
@@ -225,6 +234,7 @@ Partial Public Class Form_sabt_sanada
             ' This follows the same balance rule as the accounting branch. TextBox4 is debited to
             ' 701, TextBox11 is credited to 101, and TextBox10 is credited to 702.
             moda7.Connection = Form_voroda.con
+            moda7.Transaction = tr
             moda7.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
             moda7.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
             moda7.Parameters.AddWithValue("@code_s", h4)
@@ -241,6 +251,7 @@ Partial Public Class Form_sabt_sanada
             If Val(Replace(Form_factor_kharid_a.TextBox11.Text, ",", "")) <> 0 Then
                 Dim moda8 As New SqlClient.SqlCommand
                 moda8.Connection = Form_voroda.con
+                moda8.Transaction = tr
                 moda8.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 moda8.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 moda8.Parameters.AddWithValue("@code_s", h4)
@@ -258,6 +269,7 @@ Partial Public Class Form_sabt_sanada
             If Trim(Form_factor_kharid_a.TextBox10.Text) <> "" Then
                 Dim moda9 As New SqlClient.SqlCommand
                 moda9.Connection = Form_voroda.con
+                moda9.Transaction = tr
                 moda9.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 moda9.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 moda9.Parameters.AddWithValue("@code_s", h4)
@@ -275,6 +287,7 @@ Partial Public Class Form_sabt_sanada
         End If
         Dim dam6 As New SqlClient.SqlCommand
         dam6.Connection = Form_voroda.con
+        dam6.Transaction = tr
         ' The voucher number is stored on the invoice only after every line insert has returned.
         ' An exception above leaves sh_sanad untouched.
         dam6.CommandText = " update factor_kharid1 set sh_sanad=@sh_sanad where code_f=@code_f and salmali=@salmali"
@@ -283,6 +296,8 @@ Partial Public Class Form_sabt_sanada
         dam6.Parameters.AddWithValue("@code_f", Form_factor_kharid_a.TextBox1.Text)
         dam6.Parameters.AddWithValue("@salmali", codesalmali)
         dam6.ExecuteNonQuery()
+        tr.Commit()
+        End Using
         Dim noecode1 As String = ""
         ' Clearing and then restoring TextBox1 raises TextChanged even though the final text is
         ' unchanged. Assigning the same text alone would not raise it.
