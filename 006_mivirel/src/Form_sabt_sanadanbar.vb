@@ -41,6 +41,11 @@ Partial Public Class Form_sabt_sanada
             ' stored in sanad1. Rows(0) needs the voucher to exist in sanad1 for this year;
             ' otherwise this throws before anything is written.
             If Trim(ds.Tables("sanad1").Rows(0).Item(0).ToString) = Trim(Form_factor_kharid_a.TextBox2.Text) Then
+                ' The 702 and 101 defaults are confirmed before any line is written.
+                If (Trim(Form_factor_kharid_a.TextBox10.Text) <> "" AndAlso ds.Tables("pish_farz2").Rows.Count = 0) OrElse (Form_factor_kharid_a.CheckBox1.Checked AndAlso Val(Replace(Form_factor_kharid_a.TextBox11.Text, ",", "")) <> 0 AndAlso ds.Tables("pish_farz3").Rows.Count = 0) Then
+                    Pmsgbox.ShowMessage(1, "حساب پیش فرض برای این سال مالی تعریف نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
                 ' When CheckBox1 is checked, the TextBox11 amount is credited to the configured
                 ' 101 account instead of the account typed in TextBox6 and TextBox7.
                 If Form_factor_kharid_a.CheckBox1.Checked = False Then
@@ -103,8 +108,8 @@ Partial Public Class Form_sabt_sanada
                             dlt3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                             dlt3.Parameters.AddWithValue("@code_s", Val(Me.DataGridView2.CurrentRow.Cells(0).Value.ToString))
                             dlt3.Parameters.AddWithValue("@r", Val(ds.Tables("sanad2").Rows(0).Item(0).ToString) + 3)
-                            ' With no pish_farz row for 702, Rows(0) throws here after the earlier
-                            ' lines of this invoice are already written.
+                            ' The pish_farz row for 702 was confirmed above, before any line of
+                            ' this invoice was written.
                             dlt3.Parameters.AddWithValue("@code_hasab", Val("702" & ds.Tables("pish_farz2").Rows(0).Item(0).ToString))
                             dlt3.Parameters.AddWithValue("@code", 702)
                             dlt3.Parameters.AddWithValue("@code2", Val(ds.Tables("pish_farz2").Rows(0).Item(0).ToString))
