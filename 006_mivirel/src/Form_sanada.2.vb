@@ -304,7 +304,7 @@ Partial Public Class Form_sanada
         ' A new line is added only when CheckBox2 is clear and the cursor is on the last grid row.
         ' That row must have column 1 filled and a non-zero debit or credit. A Nothing value in
         ' cells 1, 3 or 4 throws on ToString.
-        If CheckBox2.Checked = False And DataGridView1.CurrentCell.RowIndex = DataGridView1.Rows.Count - 1 And Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) <> "" And (Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) <> "0" Or Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString) <> "0") Then
+        If CheckBox2.Checked = False AndAlso DataGridView1.CurrentCell.RowIndex = DataGridView1.Rows.Count - 1 AndAlso Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) <> "" AndAlso (Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) <> "0" OrElse Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString) <> "0") Then
             Dim da As New SqlDataAdapter, ds As New DataSet
             da.SelectCommand = New SqlCommand
             da.SelectCommand.Connection = Form_voroda.con
@@ -377,6 +377,7 @@ Partial Public Class Form_sanada
                 Me.ActiveControl = TextBox2
             End If
         Catch ex As Exception
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Try
             ' sabt1 runs after every key press in this box, not only Enter, and any error it
