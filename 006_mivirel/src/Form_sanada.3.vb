@@ -285,7 +285,12 @@ Partial Public Class Form_sanada
 
             End Try
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            Try
+                data_show3()
+            Catch ex2 As Exception
 
+            End Try
         End Try
 
 
@@ -464,6 +469,7 @@ Partial Public Class Form_sanada
             copy = -1
             DataGridView1.DataSource = Nothing
             TextBox2.ReadOnly = False
+            karbar = 0
         End If
         ' Voucher number 1 is exempt from the upper-limit check.
         If Trim(TextBox1.Text) <> "" And Trim(TextBox1.Text) <> "1" Then
