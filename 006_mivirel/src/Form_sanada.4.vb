@@ -208,7 +208,13 @@ Partial Public Class Form_sanada
                             ' CheckBox2 is set before sabt1 so the header is written with sabt
                             ' already True.
                             CheckBox2.Checked = True
-                            sabt1()
+                            Try
+                                sabt1()
+                            Catch ex As Exception
+                                CheckBox2.Checked = False
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                Exit Sub
+                            End Try
                             ' Runs after sabt1, which writes the header only when TextBox1 equals
                             ' TextBox6. del_k deletes lines only under the same condition.
                             del_k()
@@ -371,6 +377,8 @@ Partial Public Class Form_sanada
 
             End If
         Catch x As Exception
+            ' Only posting (sabt_sanad) runs this with CheckBox2 checked; it is told of the failure.
+            If CheckBox2.Checked Then Throw
         End Try
     End Sub
     Private Sub sabt2()
