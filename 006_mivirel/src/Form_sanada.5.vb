@@ -190,7 +190,7 @@ Partial Public Class Form_sanada
 
                 ' Once column 5 is nonzero or column 6 holds text, the row becomes read-only.
                 ' Nothing in this handler makes it editable again.
-                If Val(DataGridView1.CurrentRow.Cells(5).Value) <> 0 Or Trim(DataGridView1.CurrentRow.Cells(6).Value) <> "" Then
+                If Val(Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value)) <> 0 Or Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) <> "" Then
 
                     DataGridView1.CurrentRow.ReadOnly = True
                 End If
@@ -378,6 +378,10 @@ Partial Public Class Form_sanada
             If Len(Trim(TextBox5.Text)) > 3 AndAlso (Trim(Three(Mid(Trim(TextBox5.Text), Len(Trim(TextBox5.Text)) - 2, 3))) <> "") Then
                 mab = Adad(Mid(Trim(TextBox5.Text), 1, Len(Trim(TextBox5.Text)) - 3) & "000") + " و " & Three(Mid(Trim(TextBox5.Text), Len(Trim(TextBox5.Text)) - 2, 3)) + " ریال"
 
+            ElseIf Len(Trim(TextBox5.Text)) > 3 Then
+
+                mab = Adad(Mid(Trim(TextBox5.Text), 1, (Len(Trim(TextBox5.Text)) - 3)) & "000") & " ریال"
+
             Else
 
                 mab = Three(Trim(Val(TextBox5.Text))) + " ریال"
@@ -428,7 +432,9 @@ Partial Public Class Form_sanada
         Form_gozaresh.CrystalReportViewer1.ReportSource = a
 
         Form_gozaresh.ShowDialog()
-
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        a.Close()
+        a.Dispose()
     End Sub
 
     ''' <summary>
@@ -443,6 +449,8 @@ Partial Public Class Form_sanada
 
         If CheckBox2.Checked = False Then
             Pmsgbox.ShowMessage(1, "سند شماره " + TextBox1.Text + " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            a.Close()
+            a.Dispose()
             Exit Sub
         End If
 
@@ -493,6 +501,9 @@ Partial Public Class Form_sanada
         Form_gozaresh.CrystalReportViewer1.ReportSource = a
 
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        a.Close()
+        a.Dispose()
     End Sub
 
     ''' <summary>
