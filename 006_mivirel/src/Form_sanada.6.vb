@@ -241,7 +241,7 @@ Partial Public Class Form_sanada
             End If
 
         Catch ex As Exception
-
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -330,9 +330,10 @@ Partial Public Class Form_sanada
                     Exit Sub
                 End Try
 
-                ' The grid row at index copy - 1 is treated as the copied line, which assumes line
-                ' number r sits at index r - 1 in the grid.
-                If Not Val(DataGridView1.Rows(copy - 1).Cells(5).Value.ToString) = 0 Then
+                ' When the copy came from the open voucher, the grid row at index copy - 1 is
+                ' treated as the copied line, which assumes line number r sits at index r - 1 in
+                ' the grid.
+                If copy_sanad = Me.TextBox1.Text AndAlso copy <= DataGridView1.Rows.Count AndAlso Not Val(DataGridView1.Rows(copy - 1).Cells(5).Value.ToString) = 0 Then
                     copy = -1
                 End If
 
@@ -393,7 +394,7 @@ Partial Public Class Form_sanada
                 End If
 
 
-                Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(copy - 1).Cells(0)
+                If copy > 0 AndAlso copy <= Me.DataGridView1.Rows.Count Then Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(copy - 1).Cells(0)
                 ' Both values are cleared, so one copy can be pasted only once.
                 copy = -1
                 copy_sanad = ""
@@ -403,7 +404,9 @@ Partial Public Class Form_sanada
             End If
 
         Catch ex As Exception
-
+            copy = -1
+            copy_sanad = ""
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
