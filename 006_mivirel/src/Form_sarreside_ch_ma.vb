@@ -50,7 +50,7 @@ Public Class Form_sarreside_ch_ma
             End If
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -79,7 +79,7 @@ Public Class Form_sarreside_ch_ma
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         ' This uses dtab1 and dat3 from setdrid, so the report filters on the same date and rules
         ' as the grid.
-        If Val(dtab1.Rows(0)(0).ToString) > 0 Then
+        If dtab1 IsNot Nothing AndAlso dtab1.Rows.Count > 0 AndAlso Val(dtab1.Rows(0)(0).ToString) > 0 Then
 
 
             Dim rpt As New gozareshe_sarresideh_chek_moshtarian
