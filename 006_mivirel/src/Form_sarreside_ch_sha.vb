@@ -14,12 +14,12 @@ Public Class Form_sarreside_ch_sha
             ' Only the first row of sabt_asnad is read; its value is d, the number of days ahead.
             dtab1 = DirectCast(objDbfunctions.FunQry("SELECT sarrasid_chek_sh FROM   sabt_asnad  ", ClsFunction.DataType.DataTable), DataTable)
             d = Val(dtab1.Rows(0).Item(0).ToString)
-            dat1 = Mid(DateAdd(DateInterval.Day, d, Now), 1, 10)
+            Dim due As Date = DateAdd(DateInterval.Day, d, Now)
+            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
 
-            ' The day comes from characters 9 and 10 of the date text, while year and month come
-            ' from parsing dat1.
-            dat2 = Mid(DateAdd(DateInterval.Day, d, Now), 9, 2)
-            dat3 = Form_main.MiladiToShamsi(Year(CDate(dat1)), Month(CDate(dat1)), Val(dat2))
+            ' Year, month and day all come from the same date value.
+            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
+            dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
 
             ' A setting of zero or below leaves the grid empty and the totals untouched.
             If Val(dtab1.Rows(0).Item(0).ToString) > 0 Then
@@ -39,6 +39,7 @@ Public Class Form_sarreside_ch_sha
                 sum_bad1.Text = DataGridView1.Rows.Count
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -65,7 +66,7 @@ Public Class Form_sarreside_ch_sha
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         ' Reuses dtab1 and dat3 from setdrid, so the report uses the grid's filter.
-        If Val(dtab1.Rows(0).Item(0).ToString) > 0 Then
+        If dtab1 IsNot Nothing AndAlso dtab1.Rows.Count > 0 AndAlso Val(dtab1.Rows(0).Item(0).ToString) > 0 Then
             Dim sarrsid As New gozareshe_sarreside_cheke_sherkat
             rep_set.seting(sarrsid, "", "", "", "")
             sarrsid.RecordSelectionFormula = "{chek_kol_sh.date_chek} ='" & dat3 & "'   and ({chek_kol_sh.vazeyat}=1 ) and {chek_kol_sh.salmali}=" & codesalmali & ""
