@@ -334,7 +334,7 @@ Partial Public Class Form_search_sanad_kol_a
         Dim st As String = Trim(dt.Rows(0)(0).ToString)
         Dim M As String = Trim(ComboBox5.Text)
 
-        Select Case M
+        Select Case Val(M)
 
             ' Months 1 to 6 end on day 31, months 7 to 11 on day 30 and month 12 on day 29. For
             ' month 7 the range is YYYY/07/01 to YYYY/07/30.
