@@ -418,7 +418,10 @@ Partial Public Class Form_search_sanad_kol_a
             Form_gozaresh.CrystalReportViewer1.ReportSource = Rprt
 
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
         End If
+        Rprt.Close()
+        Rprt.Dispose()
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
