@@ -11,6 +11,7 @@ Partial Public Class Form_search_sanad_kol_a
             Form_yafte_sanad_kol_a.print()
         End If
         If TabControl1.SelectedTab.Name = "TabItem2" Then
+            dtab = Nothing
             If (Not (Trim(TextBox22.Text) = "")) And (Not (Trim(TextBox21.Text) = "")) Then
                 ' Val turns non-numeric bounds into 0. Only rows with sabt true for the current
                 ' codesalmali are listed, and they are ordered by code_s so reports appear in
