@@ -126,7 +126,8 @@ Partial Public Class Form_search_sanad_kol_a
             TextBox15.Text = Val(Form_moro_asnad_a.DataGridView1.Rows(Form_moro_asnad_a.DataGridView1.Rows.Count - 1).Cells(0).Value.ToString)
 
         Catch ex As Exception
-
+            TextBox16.Clear()
+            TextBox15.Clear()
         End Try
         ' Focus goes to the start number with its text selected, so typing replaces it.
         Me.ActiveControl = TextBox16
