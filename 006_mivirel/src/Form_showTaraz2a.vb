@@ -239,7 +239,7 @@ Public Class Form_showTaraz2a
 
                 st5 = " and code between '" & Val(Form_taraza.TextBox58.Text) & "' and '" & Val(Form_taraza.TextBox56.Text) & "'"
             ElseIf Not Trim(Form_taraza.TextBox65.Text) = "" And Not Trim(Form_taraza.TextBox63.Text) = "" Then
-                st5 = " and (code2 between '" & Val(Form_taraza.TextBox7.Text) & "' and '" & Val(Form_taraza.TextBox12.Text) & "' and code2<> 0 )"
+                st5 = " and (code2 between '" & Val(Form_taraza.TextBox65.Text) & "' and '" & Val(Form_taraza.TextBox63.Text) & "' and code2<> 0 )"
             Else
                 st5 = ""
             End If
@@ -447,10 +447,10 @@ Public Class Form_showTaraz2a
         End If
         Dim re2 As New taraz_2
         rep_set.seting(re2, "", "", "", "")
-        re2.SetParameterValue("mincode_s", Val(Form_taraza.TextBox59.Text))
-        re2.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox54.Text))
-        re2.SetParameterValue("mindate", Trim(Form_taraza.TextBox53.Text))
-        re2.SetParameterValue("maxdate", Trim(Form_taraza.TextBox2.Text))
+        re2.SetParameterValue("mincode_s", Val(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox59.Text, Form_taraza.TextBox51.Text)))
+        re2.SetParameterValue("maxcode_s", Val(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox54.Text, Form_taraza.TextBox1.Text)))
+        re2.SetParameterValue("mindate", Trim(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox60.Text, Form_taraza.TextBox53.Text)))
+        re2.SetParameterValue("maxdate", Trim(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox52.Text, Form_taraza.TextBox2.Text)))
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = re2
 
