@@ -126,7 +126,7 @@ Trim(Form_taraza.TextBox63.Text) <> "" Then
                 If Trim(Form_taraza.TextBox65.Text) <> "" And _
                                   Trim(Form_taraza.TextBox63.Text) <> "" Then
 
-                    st5 = " and (code2 between '" & Val(Form_taraza.TextBox7.Text) & "' and '" & Val(Form_taraza.TextBox12.Text) & "' and code2<> 0 )"
+                    st5 = " and (code2 between '" & Val(Form_taraza.TextBox65.Text) & "' and '" & Val(Form_taraza.TextBox63.Text) & "' and code2<> 0 )"
 
                 Else
                     st5 = ""
@@ -497,7 +497,7 @@ Trim(Form_taraza.TextBox63.Text) <> "" Then
                     cmd.Parameters.AddWithValue("@mab_bas_m", 0)
                 Else
                     cmd.Parameters.AddWithValue("@mab_bad_m", 0)
-                    cmd.Parameters.AddWithValue("@mab_bas_m", Val(dtab_g.Rows(i).Item(3).ToString))
+                    cmd.Parameters.AddWithValue("@mab_bas_m", Math.Abs(Val(dtab_g.Rows(i).Item(3).ToString)))
                 End If
 
                 cmd.ExecuteNonQuery()
@@ -505,10 +505,17 @@ Trim(Form_taraza.TextBox63.Text) <> "" Then
         End If
         Dim CrTaraz4 As New taraz_4
         rep_set.seting(CrTaraz4, "", "", "", "")
-        CrTaraz4.SetParameterValue("mincode_s", Val(Form_taraza.TextBox59.Text))
-        CrTaraz4.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox54.Text))
-        CrTaraz4.SetParameterValue("mindate", Trim(Form_taraza.TextBox53.Text))
-        CrTaraz4.SetParameterValue("maxdate", Trim(Form_taraza.TextBox2.Text))
+        If Form_taraza.TabControl1.SelectedTab.Name = "TabItem2" Then
+            CrTaraz4.SetParameterValue("mincode_s", Val(Form_taraza.TextBox59.Text))
+            CrTaraz4.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox54.Text))
+            CrTaraz4.SetParameterValue("mindate", Trim(Form_taraza.TextBox60.Text))
+            CrTaraz4.SetParameterValue("maxdate", Trim(Form_taraza.TextBox52.Text))
+        Else
+            CrTaraz4.SetParameterValue("mincode_s", Val(Form_taraza.TextBox51.Text))
+            CrTaraz4.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox1.Text))
+            CrTaraz4.SetParameterValue("mindate", Trim(Form_taraza.TextBox53.Text))
+            CrTaraz4.SetParameterValue("maxdate", Trim(Form_taraza.TextBox2.Text))
+        End If
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = CrTaraz4
         Form_gozaresh.ShowDialog()
