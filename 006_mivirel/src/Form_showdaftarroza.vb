@@ -409,6 +409,8 @@ Public Class Form_showdaftarroza
             Call setgridmatabeg()
         ElseIf jellomkol = "ماهيانه" Then
             Call setgridmah()
+            bad = 0
+            bas = 0
             TextBox8.Text = ""
             TextBox4.Text = ""
         End If
