@@ -190,12 +190,11 @@ Partial Public Class Form_tarif_hasab_a
             TextBox6.Text = Trim(ds.Tables("hasab_moein").Rows(0)(3).ToString)
             TextBox5.Text = Trim(ds.Tables("hasab_moein").Rows(0)(4).ToString)
             TextBox8.Text = Trim(ds.Tables("hasab_moein").Rows(0)(5).ToString)
-            ' A column 6 value that cannot convert to Boolean is ignored, and the checkbox keeps
-            ' its previous state.
+            ' A column 6 value that cannot convert to Boolean leaves the checkbox unchecked.
             Try
                 RadioButton1.Checked = Trim((ds.Tables("hasab_moein").Rows(0)(6)))
             Catch ex As Exception
-
+                RadioButton1.Checked = False
             End Try
             TextBox7.Text = Trim(ds.Tables("hasab_moein").Rows(0)(7).ToString)
             TextBox10.Text = Trim(ds.Tables("hasab_moein").Rows(0)(8).ToString)
