@@ -48,10 +48,11 @@ Partial Public Class Form_tarif_hasab_a
                     Me.TextBox11.Text = max_moein()
                 End If
                 Me.ActiveControl = TextBox11
-                Me.TextBox4.SelectAll()
+                Me.TextBox11.SelectAll()
             Else
                 Pmsgbox.ShowMessage(1, "کد مورد نظر موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                Me.TextBox5.SelectAll()
+                Me.ActiveControl = TextBox14
+                Me.TextBox14.SelectAll()
             End If
         End If
 
