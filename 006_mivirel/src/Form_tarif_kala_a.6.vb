@@ -11,9 +11,9 @@ Partial Public Class Form_tarif_kala_a
         If e.KeyCode = Windows.Forms.Keys.F2 Then ne2()
         If e.KeyCode = Windows.Forms.Keys.F11 Then Me.ActiveControl = TextBox18
         If e.KeyCode = Windows.Forms.Keys.Delete Then
-            ' This puts the first list entry back as the text. It throws if the combo has no
+            ' This puts the first list entry back as the text. It does nothing if the combo has no
             ' items.
-            ComboBox1.Text = Trim(ComboBox1.Items(0))
+            If ComboBox1.Items.Count > 0 Then ComboBox1.Text = Trim(ComboBox1.Items(0))
 
         End If
 
@@ -125,8 +125,8 @@ Partial Public Class Form_tarif_kala_a
         ' boxes assigned before the failure keep their new values.
         Try
             TextBox1.Text = Trim(DataGridView1.CurrentRow.Cells(0).Value)
-            TextBox2.Text = Trim(DataGridView1.CurrentRow.Cells(1).Value)
-            TextBox3.Text = Trim(DataGridView1.CurrentRow.Cells(2).Value)
+            TextBox2.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(1).Value))
+            TextBox3.Text = Trim(Convert.ToString(DataGridView1.CurrentRow.Cells(2).Value))
             DataGridView1.CurrentRow.Selected = True
         Catch ex As Exception
         End Try
