@@ -223,13 +223,18 @@ Partial Public Class Form_tarif_kala_a
     Private Sub Form_tarif_kala_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim datatbl_dastresi As New DataTable
         datatbl_dastresi = modPublic.objDbfunctions.FunQry("SELECT kala FROM vorod where code ='" & Val(Fensaro.set_data.IdKarbar) & "' ", ClsFunction.DataType.DataTable)
-        ' When the user's kala flag in vorod is False, the form is disposed during Load and is
-        ' never used.
+        ' When the user's kala flag in vorod is False, the form is marked here and closed once
+        ' it has been shown, and is never used.
         If datatbl_dastresi.Rows(0)(0) = False Then
-            Me.Dispose()
+            dastresi_kala = False
         End If
     End Sub
+    Private dastresi_kala As Boolean = True
     Private Sub Form7_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not dastresi_kala Then
+            Me.Close()
+            Return
+        End If
         Dim dataGridViewCellStyle144 As New DataGridViewCellStyle()
         dataGridViewCellStyle144.Alignment = DataGridViewContentAlignment.BottomRight
         Dim dataGridViewCellStyle4 As New DataGridViewCellStyle()
