@@ -333,14 +333,14 @@ Public Class Form_yafte_sanad_kol_a
             If Trim(Form_search_sanad_kol_a.TextBox6.Text) <> "" And Trim(Form_search_sanad_kol_a.TextBox13.Text) <> "" Then
                 Me.s1 = " and {sanad.code} in " & Val(Form_search_sanad_kol_a.TextBox6.Text) & " to " & Val(Form_search_sanad_kol_a.TextBox13.Text) & ""
             ElseIf Trim(Form_search_sanad_kol_a.TextBox7.Text) <> "" And Trim(Form_search_sanad_kol_a.TextBox12.Text) <> "" Then
-                Me.s1 = " and ({sanad.code2} in " & Val(Form_search_sanad_kol_a.TextBox7.Text) & " to  " & Val(Form_search_sanad_kol_a.TextBox12.Text) & "' and  {sanad.code2}<> 0 )"
+                Me.s1 = " and ({sanad.code2} in " & Val(Form_search_sanad_kol_a.TextBox7.Text) & " to  " & Val(Form_search_sanad_kol_a.TextBox12.Text) & " and  {sanad.code2}<> 0 )"
             Else
                 Me.s1 = ""
             End If
         End If
 
         If Trim(Form_search_sanad_kol_a.TextBox7.Text) <> "" And Trim(Form_search_sanad_kol_a.TextBox12.Text) <> "" Then
-            Me.s2 = " '"
+            Me.s2 = ""
         Else
             Me.s2 = ""
         End If
@@ -351,13 +351,13 @@ Public Class Form_yafte_sanad_kol_a
             Me.s3 = ""
         End If
 
-        If Trim(Form_search_sanad_kol_a.TextBox2.Text) <> "" Then
+        If Trim(Form_search_sanad_kol_a.TextBox2.Text) <> "" And Trim(Form_search_sanad_kol_a.TextBox19.Text) <> "" Then
             Me.s4 = " and {sanad.sh_atf} in " & Form_search_sanad_kol_a.TextBox2.Text & " to " & Form_search_sanad_kol_a.TextBox19.Text & ""
         Else
             Me.s4 = ""
         End If
         If Trim(Form_search_sanad_kol_a.TextBox1.Text) <> "" Then
-            Me.s5 = " and {sanad.sharh} like '*" & Form_search_sanad_kol_a.TextBox1.Text & "*'"
+            Me.s5 = " and {sanad.sharh} like '*" & Replace(Form_search_sanad_kol_a.TextBox1.Text, "'", "''") & "*'"
         Else
             Me.s5 = ""
         End If
@@ -375,7 +375,7 @@ Public Class Form_yafte_sanad_kol_a
         End If
 
         If Trim(Form_search_sanad_kol_a.TextBox18.Text) <> "" Then
-            Me.s8 = " and {sanad.sharh_artical} like '*" & Form_search_sanad_kol_a.TextBox18.Text & "*'"
+            Me.s8 = " and {sanad.sharh_artical} like '*" & Replace(Form_search_sanad_kol_a.TextBox18.Text, "'", "''") & "*'"
         Else
             Me.s8 = ""
         End If
