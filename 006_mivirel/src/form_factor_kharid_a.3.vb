@@ -196,16 +196,16 @@ Partial Public Class Form_factor_kharid_a
             If DataGridView1.CurrentCell.ColumnIndex = 3 Then
                 test_code_anbar()
             End If
-            If DataGridView1.CurrentCell.ColumnIndex = 6 And Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) = 0 Then
+            If DataGridView1.CurrentCell.ColumnIndex = 6 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)) = 0 Then
                 p = DataGridView1.CurrentCell.RowIndex
                 Pmsgbox.ShowMessage(1, "لطفا تعداد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
-            If DataGridView1.CurrentCell.ColumnIndex = 7 And Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) = 0 Then
+            If DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)) = 0 Then
                 Me.j = DataGridView1.CurrentCell.RowIndex
                 Me.k = DataGridView1.CurrentCell.ColumnIndex
                 Pmsgbox.ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
-            If DataGridView1.RowCount > 0 And DataGridView1.CurrentCell.ColumnIndex = 7 Then
+            If DataGridView1.RowCount > 0 AndAlso DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)) = 0 Then
                 Me.j = DataGridView1.CurrentCell.RowIndex
                 Me.k = DataGridView1.CurrentCell.ColumnIndex
             End If
@@ -226,7 +226,7 @@ Partial Public Class Form_factor_kharid_a
             End If
             ' Each factor is rounded to 2 places before multiplying, but the product is not
             ' rounded. For example 1.5 × 1200.126 gives 1.5 × 1200.13 = 1800.195.
-            DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(DataGridView1.CurrentRow.Cells(6).Value.ToString), 2) * Math.Round(Val(DataGridView1.CurrentRow.Cells(7).Value.ToString), 2)
+            DataGridView1.CurrentRow.Cells(8).Value = Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(6).Value)), 2) * Math.Round(Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)), 2)
             Call sabt1()
             Call sabt2()
             ' Commas must be stripped first, because Val stops at the first comma:
