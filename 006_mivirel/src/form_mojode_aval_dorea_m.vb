@@ -35,6 +35,15 @@ Partial Public Class Form_mojode_aval_dorea_m
         myDs5 = Nothing
 
     End Function
+    Private Function claim_code() As Boolean
+        Dim cmd As New SqlClient.SqlCommand
+        cmd.Connection = Form_voroda.con
+        cmd.CommandText = " update mojode_aval_dore_m set falag='1' where code=@code and salmali=@salmali and (falag<>'1' or falag is null)"
+        cmd.CommandType = CommandType.Text
+        cmd.Parameters.AddWithValue("@code", TextBox1.Text)
+        cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
+        Return cmd.ExecuteNonQuery() > 0
+    End Function
     Private Sub ne()
 
         ' This uses the same saved-state test as the navigation buttons.
@@ -260,8 +269,9 @@ Partial Public Class Form_mojode_aval_dorea_m
             ' A falag of "1" means another form holds the record. Only when it is not "1" is the
             ' record loaded, marked, and its code copied to TextBox22. TextBox22 is what the
             ' navigation buttons compare against.
-            If Trim(myDs.Tables("sanad_f").Rows(0).Item(0).ToString) <> "1" Then
+            If Trim(myDs.Tables("sanad_f").Rows(0).Item(0).ToString) <> "1" AndAlso claim_code() Then
 
+                DataGridView1.CancelEdit()
                 db_show()
 
                 Dim cmd As New SqlClient.SqlCommand
