@@ -177,7 +177,7 @@ Partial Public Class Form_tarif_kala_a
                 cmd_U.Connection = Form_voroda.con
                 ' code1 takes part in the WHERE clause as well as the SET list. Both use the same
                 ' @code1 value, so the row keeps its group code.
-                cmd_U.CommandText = " update kala set Noe=@Noe,code1=@code1,vahad=@vahad,nogta_s=@nogta_s,gimat1=@gimat1,gimat2=@gimat2,gimat3=@gimat3,gimat4=@gimat4,m_f=@m_f,code_k=@code_k,name2=@name2 where code2=@code2 and code1=@code1 "
+                cmd_U.CommandText = " update kala set Noe=@Noe,code1=@code1,vahad=@vahad,nogta_s=@nogta_s,gimat1=@gimat1,gimat2=@gimat2,gimat3=@gimat3,gimat4=@gimat4,m_f=@m_f,code_k=@code_k,name2=@name2 where code2=@code2 and code1=@code1 and salmali=@salmali "
                 cmd_U.CommandType = CommandType.Text
                 cmd_U.Parameters.AddWithValue("@Noe", ComboBox3.SelectedIndex)
                 cmd_U.Parameters.AddWithValue("@code1", Val(TextBox5.Text))
@@ -191,6 +191,7 @@ Partial Public Class Form_tarif_kala_a
                 cmd_U.Parameters.AddWithValue("@m_f", Trim(TextBox13.Text))
                 cmd_U.Parameters.AddWithValue("@code_k", Trim(TextBox5.Text) & Trim(TextBox7.Text))
                 cmd_U.Parameters.AddWithValue("@name2", TextBox6.Text)
+                cmd_U.Parameters.AddWithValue("@salmali", codesalmali)
                 cmd_U.ExecuteNonQuery()
 
                 ' cmd_U is reused, so its parameters @name2 and @code_k from the kala update are
