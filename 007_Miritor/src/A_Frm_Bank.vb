@@ -225,6 +225,8 @@ Public Class A_Frm_Bank
                 F1_Frm_Sazeman.Dispose()
                 Exit Function
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Function
         End Try
         If Trim(TextboxX_chekadAll1.Text) = "" Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق با کد " & code & " ثبت شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
