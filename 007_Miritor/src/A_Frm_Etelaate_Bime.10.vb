@@ -230,7 +230,6 @@ Partial Public Class A_Frm_Etelaate_Bime
             ' The date is set before set_sabt_khadamat_darmani because that method looks the
             ' record up by this box.
             TextBoxX27.Text = Trim(dt5.Rows(0)(18).ToString)
-            set_sabt_khadamat_darmani()
             TextBoxX19.Text = Trim(dt5.Rows(0)(0).ToString)
             ComboBox1.Text = Trim(dt5.Rows(0)(1).ToString)
             TextBoxX18.Text = Trim(dt5.Rows(0)(2).ToString)
@@ -249,6 +248,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             TextBoxX17.Text = Trim(dt5.Rows(0)(15).ToString)
             TextBoxX24.Text = Trim(dt5.Rows(0)(16).ToString)
             TextBoxX25.Text = Trim(dt5.Rows(0)(17).ToString)
+            set_sabt_khadamat_darmani()
         Else
             ' Cleared before the layout call so the lookup uses the cleared date rather than the
             ' previous record's date.
