@@ -202,6 +202,9 @@ Partial Public Class A_Frm_Etelaate_Bime
             If TextboxX_chekadAll7.Enabled = False Then
                 Pmsgbox.ShowMessage(1, "تاریخ اجرای " & t1.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
                 e.Cancel = True
+            ElseIf TextboxX_chekadAll5.Enabled = False Then
+                Pmsgbox.ShowMessage(1, "تاریخ اجرای " & TextBoxX27.Text & " ثبت نشده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, Microsoft.VisualBasic.MsgBoxStyle.OkOnly)
+                e.Cancel = True
             End If
         End If
     End Sub
