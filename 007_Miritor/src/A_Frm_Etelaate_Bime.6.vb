@@ -201,7 +201,7 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' elsewhere is reported instead of silently skipped.
         dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_tamin_ejtemai where code_makhfi ='" & Val(TextboxX3.Text) & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_tamin_ejtemai where code_makhfi ='" & Val(TextboxX3.Text) & "'", ClsFunction.DataType.String).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ShowMessage(1, " تاریخ اجرای " & Trim(TextboxX_chekadAll2.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If ShowMessage(1, "آیا می خواهید اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
