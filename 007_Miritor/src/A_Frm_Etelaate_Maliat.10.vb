@@ -32,6 +32,11 @@ Partial Public Class A_Frm_Etelaate_Maliat
                 End If
 
                 dt = objDbfunctions.FunQry("SELECT TIN_codemeli FROM p_etelaate_maliat where TIN_codemeli =N'" & Replace(Trim(TextboxX_fensaroAll11.Text), "'", "''") & "' and code_etelaat <> '" & Val(TextboxX_fensaroAll7.Text) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and noe_moadi1 ='0' ", ClsFunction.DataType.DataTable)
+                If dt.Rows.Count > 0 And Trim(TextboxX_fensaroAll11.Text) <> "" Then
+                    Pmsgbox.ShowMessage(1, "کد ملی مورد نظر قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    TextboxX_fensaroAll11.Focus()
+                    Exit Sub
+                End If
 
             ElseIf ComboBox1.SelectedIndex = 1 Then ' اگر نوع مودی حقیقی باشد
 
@@ -176,6 +181,8 @@ Partial Public Class A_Frm_Etelaate_Maliat
                         F1_Frm_Sazeman.Dispose()
                         Exit Sub
                     End If
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End Try
 
 
