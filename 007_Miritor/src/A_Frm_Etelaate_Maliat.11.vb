@@ -148,6 +148,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
             Else
                 set_sabt_edit_etelaat()
+                TextboxX_fensaroAll7.Enabled = True
             End If
 
 
