@@ -171,10 +171,10 @@ Partial Public Class A_Frm_Etelaate_Maliat
                 ' The length check applies only when index 1 is selected; for index 0 any
                 ' non-empty text passes. Val reads the leading digits as a number, and anything
                 ' below 1,000,000,000 is rejected. For example, "123456789" gives 123,456,789 and
-                ' is rejected, while "1234567890" passes. "0123456789" also gives 123,456,789 and
-                ' is rejected. Text such as "12abc" gives 12. There is no upper bound or digit
-                ' check beyond this.
-                If ComboBox1.SelectedIndex = 1 And Val(TextboxX_fensaroAll11.Text) < 1000000000 Then
+                ' is rejected, while "1234567890" passes. "0123456789" gives 123,456,789 but
+                ' passes as a ten-digit code. Text such as "12abc" gives 12. There is no upper
+                ' bound or digit check beyond this.
+                If ComboBox1.SelectedIndex = 1 And Val(TextboxX_fensaroAll11.Text) < 1000000000 And Not IsTenDigitCode(TextboxX_fensaroAll11.Text) Then
                     Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextboxX_fensaroAll11.Focus()
                     ' Exit Sub stops focus from moving on to t1 after the message.
@@ -309,10 +309,10 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             If Trim(Me.TextboxX_fensaroAll17.Text) <> "" Then
-                ' The first signatory's national code gets the same 1,000,000,000 lower bound as
-                ' TextboxX_fensaroAll11, but here it applies whatever the entity type. For
+                ' The first signatory's national code must be exactly ten digits, and this
+                ' applies whatever the entity type. For
                 ' example, "987654321" is rejected.
-                If Val(TextboxX_fensaroAll17.Text) < 1000000000 Then
+                If Not IsTenDigitCode(TextboxX_fensaroAll17.Text) Then
                     Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextboxX_fensaroAll17.Focus()
                     ' Exit Sub keeps focus here instead of letting it fall through to
@@ -381,14 +381,14 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' The second signatory is optional. An empty national code moves straight on, and only
-            ' a non-empty one must reach 1,000,000,000. VB's And evaluates both sides, but Val of
-            ' empty text is 0, so an empty field still fails the Trim test and is let through.
-            If Trim(Me.TextboxX_fensaroAll21.Text) <> "" And Val(TextboxX_fensaroAll21.Text) < 1000000000 Then
+            ' a non-empty one must be exactly ten digits. VB's And evaluates both sides, but an
+            ' empty field still fails the Trim test and is let through.
+            If Trim(Me.TextboxX_fensaroAll21.Text) <> "" And Not IsTenDigitCode(TextboxX_fensaroAll21.Text) Then
                 Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextboxX_fensaroAll21.Focus()
                 Exit Sub
             End If
-            ' Focus moves on whenever the value is empty or passes the bound.
+            ' Focus moves on whenever the value is empty or passes the check.
             TextboxX_fensaroAll22.Focus()
         End If
     End Sub
@@ -409,5 +409,14 @@ Partial Public Class A_Frm_Etelaate_Maliat
             End If
         End If
     End Sub
+
+    Private Function IsTenDigitCode(ByVal s As String) As Boolean
+        Dim t As String = Trim(s)
+        If Len(t) <> 10 Then Return False
+        For Each c As Char In t
+            If c < "0"c Or c > "9"c Then Return False
+        Next
+        Return True
+    End Function
 
 End Class
