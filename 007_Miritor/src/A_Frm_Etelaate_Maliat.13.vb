@@ -129,9 +129,9 @@ Partial Public Class A_Frm_Etelaate_Maliat
                 cmd.Connection = ClsFunction.setcon
 
                 ' Whether this inserts or updates depends on whether the code already exists in
-                ' this scope. A blank box looks up code 0. A typed code that is not found is
+                ' this scope. A blank box always inserts. A typed code that is not found is
                 ' inserted as typed.
-                If dt.Rows.Count < 1 Then   'add new
+                If dt.Rows.Count < 1 Or Trim(TextboxX_fensaroAll5.Text) = "" Then   'add new
                     ' A generated code is used only when the box is blank. The generated value can
                     ' be 0 once codes pass 9999.
                     If Trim(TextboxX_fensaroAll5.Text) = "" Then code = max_code_raste()
