@@ -47,8 +47,8 @@ Partial Public Class A_Frm_Etelaate_Maliat
     End Sub
 
     ''' <summary>
-    ''' Every step runs inside one Try, so a failure in any step silently skips all later steps,
-    ''' including setting ToolStripButton1's visibility.
+    ''' Every step runs inside one Try, so a failure in any step skips all later steps. The Catch
+    ''' then hides ToolStripButton1 and shows the error.
     ''' </summary>
     Private Sub Frm_Etelaate_Maliat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -89,7 +89,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
             ' The first four characters of shoro are read as the year, e.g. "1399/01/01" gives
             ' 1399. If no row was found, shoro stays Nothing and Substring throws. The Catch then
-            ' leaves ToolStripButton1 as the designer set it.
+            ' hides ToolStripButton1.
             If (NoeMali = 1) And (Val(shoro.Substring(0, 4))) >= 1399 Then
 
                 If TabControl1.SelectedTab.Name = "TabItem3" Then
@@ -103,7 +103,8 @@ Partial Public Class A_Frm_Etelaate_Maliat
             End If
 
         Catch ex As Exception
-
+            Me.ToolStripButton1.Visible = False
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
