@@ -194,6 +194,8 @@ Partial Public Class A_Frm_Etelaate_Maliat
                                                 Try
                                                     cmd.ExecuteNonQuery()
                                                 Catch ex_etelaate
+                                                    Pmsgbox.ShowMessage(1, ex_etelaate.Message, "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                                                    Exit Sub
                                                 End Try
                                             End If
 
