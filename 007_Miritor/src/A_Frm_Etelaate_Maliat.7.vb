@@ -24,7 +24,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
             TextBoxX27.Text = Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_jadvale_maliati where code_makhfi ='" & Replace(Trim(TextboxX_chekadAll3.Text), "'", "''") & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", DataType.String).ToString)
         End If
         Dim DataTable As New DataTable
-        If Not DateFunction.controle_tarikh_system(Trim(TextBoxX27.Text), "صدور") Then
+        If Not DateFunction.controle_tarikh_system(Trim(TextBoxX27.Text), "اجرا") Then
             TextBoxX27.Focus()
             Exit Sub
         End If
@@ -78,6 +78,11 @@ Partial Public Class A_Frm_Etelaate_Maliat
             DataTable = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_jadvale_maliati where tarikh_ejra ='" & Replace(Trim(TextBoxX27.Text), "'", "''") & "'  and code_gorohe_maliati='" & Val(TextBoxX21.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", DataType.DataTable)
         Else
             DataTable = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_jadvale_maliati where tarikh_ejra ='" & Replace(Trim(TextBoxX27.Text), "'", "''") & "' and code_gorohe_maliati='" & Val(TextBoxX21.Text) & "' and code_makhfi <> '" & Val(TextboxX_chekadAll3.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", DataType.DataTable)
+        End If
+        If DataTable.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "تاریخ اجرا مورد نظر قبلا ثبت شده است", "خطا")
+            TextBoxX27.Focus()
+            Exit Sub
         End If
 
         If Trim(TextBoxX22.Text) = "" Then
@@ -141,6 +146,11 @@ Partial Public Class A_Frm_Etelaate_Maliat
             DataTable = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_jadvale_maliati where tarikh_ejra ='" & Replace(Trim(TextBoxX27.Text), "'", "''") & "'  and code_gorohe_maliati='" & Val(TextBoxX21.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", DataType.DataTable)
         Else
             DataTable = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_jadvale_maliati where tarikh_ejra ='" & Replace(Trim(TextBoxX27.Text), "'", "''") & "' and code_gorohe_maliati='" & Val(TextBoxX21.Text) & "' and code_makhfi <> '" & Val(TextboxX_chekadAll3.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", DataType.DataTable)
+        End If
+        If DataTable.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "تاریخ اجرا مورد نظر قبلا ثبت شده است", "خطا")
+            TextBoxX27.Focus()
+            Exit Sub
         End If
 
         ' Name uniqueness is checked again after the confirmation dialog, because another save may
@@ -211,13 +221,16 @@ Partial Public Class A_Frm_Etelaate_Maliat
             ' successful save writes.
             DataTable = objDbfunctions.FunQry(" update p_jadvale_maliati set flag ='0' , sabt ='1' where code_makhfi='" & Val(TextboxX_chekadAll3.Text) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
             ' This test matches the server's exact message text and constraint name. Any change to
-            ' that text means the group dialog is not shown. Other exceptions end here with no
-            ' message, and the list below is still refreshed.
+            ' that text means the group dialog is not shown. Other exceptions show their message
+            ' and end the save without refreshing the list below.
             If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_jadvale_maliati_p_gorohe_maliati'. The conflict occurred in database 'Chekad'") <> 0 Then
                 Pmsgbox.ShowMessage(1, "گروه مالیاتی فوق توسط کاربر دیگری حذف شده است", "خطا")
                 My.Forms.F1_Frm_goroh_maliati.frm_name = "Form_Etelaate_maliat"
                 My.Forms.F1_Frm_goroh_maliati.ShowDialog()
                 My.Forms.F1_Frm_goroh_maliati.Dispose()
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا")
+                Exit Sub
             End If
         End Try
 
