@@ -85,7 +85,7 @@ Partial Public Class A_Frm_Shahr
 
                 Try
                     ' This statement and the lock release share one Try. If the save throws, the
-                    ' lock row is left in place, but the message and the refresh below still run.
+                    ' lock row is left in place and the error is shown instead of the refresh.
                     cmd.ExecuteNonQuery()
 
 
@@ -94,7 +94,8 @@ Partial Public Class A_Frm_Shahr
                     ' code and the same code_a, code_sh, code_b, code_da and code_dy values.
                     objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "_1'  and   CodeKarbar =" & code_karbar & " and code =" & Val(TextboxX_chekadAll1.Text) & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 ' The assigned code is shown only when it was generated, that is, when the code
@@ -201,12 +202,14 @@ Partial Public Class A_Frm_Shahr
                     Catch ex As SqlClient.SqlException
                         ' The match relies on the exact server message text, including the
                         ' constraint, database, table and column names. Any other SqlException
-                        ' falls through to the success message and the refresh.
+                        ' is shown as it is and ends the save.
                         If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_ostan_p_keshvar'. The conflict occurred in database 'Chekad', table 'p_keshvar', column 'code_keshvar'.") Then
                             Pmsgbox.ShowMessage(1, "کشور فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             TextboxX_chekadAll10.Focus()
                             Exit Sub
                         End If
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
 
                     If Trim(TextboxX_chekadAll4.Text) = "" Then
