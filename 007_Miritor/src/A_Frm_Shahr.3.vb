@@ -127,6 +127,10 @@ Partial Public Class A_Frm_Shahr
                 Pmsgbox.ShowMessage(1, "استان فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextboxX_chekadAll11.Focus()
                 Exit Sub
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextboxX_chekadAll8.Focus()
+                Exit Sub
             End If
         End Try
 
