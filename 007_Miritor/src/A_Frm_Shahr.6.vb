@@ -137,8 +137,8 @@ Partial Public Class A_Frm_Shahr
     Private Sub keshvar_select()
         If DataGridView2.Rows.Count > 0 Then
             Try
-                ' A failed query lands in the empty Catch below, and the method then carries on to
-                ' the next level anyway.
+                ' A missing current row lands in the Catch below, which stops the method before the
+                ' next level is opened. A failed query gives an empty table, reported as deleted.
                 dt = objDbfunctions.FunQry("select code_keshvar from p_keshvar where code_keshvar = '" & Val(DataGridView2.CurrentRow.Cells(0).Value.ToString) & "' ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count < 1 Then
                     Pmsgbox.ShowMessage(1, " ردیف فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -149,7 +149,7 @@ Partial Public Class A_Frm_Shahr
                     Exit Sub
                 End If
             Catch ex As Exception
-
+                Exit Sub
             End Try
             Try
                 ' The parent code is written only when the box is empty, so a value already there
@@ -315,8 +315,9 @@ Partial Public Class A_Frm_Shahr
             End Try
             Me.ActiveControl = DataGridView3
             Try
-                ' Only the selection is set here. CurrentCell is left as it is, and dg_select and
-                ' ostan_select read CurrentRow.
+                ' Setting CurrentCell first makes CurrentRow match the selected row, since
+                ' dg_select and ostan_select read CurrentRow.
+                DataGridView3.CurrentCell = DataGridView3.Rows(0).Cells(0)
                 DataGridView3.Rows(0).Selected = True
             Catch ex As Exception
             End Try
