@@ -100,6 +100,10 @@ Public Class A_Frm_Tatilat
             Exit Sub
         End If
         Dim code_tat As Integer = Val(Me.TextBox1.Text)
+        If Trim(Me.TextBox1.Text) = "" AndAlso max_code_tatili() < 1 Then
+            Pmsgbox.ShowMessage(1, "کد جدید قابل ثبت نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         dt = objDbfunctions.FunQry("SELECT code_tatili FROM p_tatili where code_tatili ='" & Val(TextBox1.Text) & "'", ClsFunction.DataType.DataTable)
 
         Dim cmd As New SqlClient.SqlCommand
@@ -250,9 +254,9 @@ Public Class A_Frm_Tatilat
             Me.CheckBoxX4.Checked = dt.Rows(0).Item(1)
         Else
             ' Only the next free code may be typed for a new record. With a maximum of 7, typing 8
-            ' is allowed and 9 is rejected. Once codes pass 999 the limit is 0, so every unknown
-            ' positive code is rejected.
-            If Val(Me.TextBox1.Text) > max_code_tatili() Then
+            ' is allowed and 9 is rejected. Once codes pass 999 the limit is 0, and a typed code is
+            ' then taken as it is.
+            If max_code_tatili() > 0 And Val(Me.TextBox1.Text) > max_code_tatili() Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_tatili() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.TextBox1.Clear()
                 Me.TextBox1.Focus()
