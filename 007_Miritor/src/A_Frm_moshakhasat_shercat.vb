@@ -89,7 +89,7 @@ Public Class A_Frm_moshakhasat_shercat
         Catch ex As Exception
 
         End Try
-        mypic = stream.GetBuffer()
+        mypic = stream.ToArray()
         stream.Close()
         mycom.Parameters.AddWithValue("@arm", mypic)
 
