@@ -230,6 +230,11 @@ peyvast_sal:
 
         Try
             sqlComm.ExecuteNonQuery()
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
+        Try
 
             ' This clears this form's flag row for the user. It reads the code from TextBoxX1,
             ' which is 0 for a new period.
