@@ -34,10 +34,10 @@ Partial Public Class A_Frm_sal_mali
         strsql += "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" + code_dore + ", " + code_estekhdam + ", 12, 29 " + saat + ", 1, 0, 6, N'" + set_data.code_a + "', N'" + set_data.code_sh + "', N'" + set_data.code_b + "', N'" + set_data.code_da + "', N'" + set_data.code_dy + "')"
 
         Try
-            objDbfunctions.FunQry(strsql, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(strsql) Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -62,10 +62,10 @@ Partial Public Class A_Frm_sal_mali
         strsql += "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" + code_dore + ", " + code_estekhdam + ", 11, 30 " + saat + ", 1, 0, 5, N'" + set_data.code_a + "', N'" + set_data.code_sh + "', N'" + set_data.code_b + "', N'" + set_data.code_da + "', N'" + set_data.code_dy + "')"
         strsql += "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" + code_dore + ", " + code_estekhdam + ", 12, 29 " + saat + ", 1, 0, 6, N'" + set_data.code_a + "', N'" + set_data.code_sh + "', N'" + set_data.code_b + "', N'" + set_data.code_da + "', N'" + set_data.code_dy + "')"
         Try
-            objDbfunctions.FunQry(strsql, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(strsql) Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
