@@ -63,8 +63,9 @@ Partial Public Class A_Frm_sal_mali
         "', N'" & set_data.code_sh & "', N'" & set_data.code_b & "', N'" & set_data.code_da & "', N'" & set_data.code_dy & "')"
 
         Try
-            objDbfunctions.FunQry(ss, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(ss) Then Throw New Exception(objDbfunctions.strerr)
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 
@@ -123,9 +124,10 @@ Partial Public Class A_Frm_sal_mali
         "', N'" & set_data.code_sh & "', N'" & set_data.code_b & "', N'" & set_data.code_da & "', N'" & set_data.code_dy & "')"
         Try
 
-            objDbfunctions.FunQry(ss, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(ss) Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End Try
 
