@@ -19,10 +19,10 @@ Partial Public Class A_Frm_sal_mali
         Query = Query & "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" & code_dore & ", " & code_estekhdam & ", 11, 30 " & saat & ", 1, 0, 5, N'" & code_a & "', N'" & code_sh & "', N'" & code_b & "', N'" & code_da & "', N'" & code_dy & "')"
         Query = Query & "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" & code_dore & ", " & code_estekhdam & ", 12, 29 " & saat & ", 1, 0, 7, N'" & code_a & "', N'" & code_sh & "', N'" & code_b & "', N'" & code_da & "', N'" & code_dy & "')"
         Try
-            objDbfunctions.FunQry(Query, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(Query) Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -41,10 +41,10 @@ Partial Public Class A_Frm_sal_mali
         Query = Query & "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" & code_dore & ", " & code_estekhdam & ", 11, 30 " & saat & ", 1, 0, 6, N'" & code_a & "', N'" & code_sh & "', N'" & code_b & "', N'" & code_da & "', N'" & code_dy & "')"
         Query = Query & "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" & code_dore & ", " & code_estekhdam & ", 12, 29 " & saat & ", 1, 0, 7, N'" & code_a & "', N'" & code_sh & "', N'" & code_b & "', N'" & code_da & "', N'" & code_dy & "')"
         Try
-            objDbfunctions.FunQry(Query, ClsFunction.DataType.DataTable)
+            If Not objDbfunctions.funNonQry(Query) Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
