@@ -33,8 +33,9 @@ Partial Public Class A_Frm_sal_mali
         sql = sql + "   INSERT [dbo].[p_tagvim_datagrid] ([salmali], [code_estekhdam], [mah], [rooz], [saat], [dagige], [sabt], [flag], [tatilat], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (" + code_dore + ", " + code_estekhdam + ", 12, 29 " + saat + ", 1, 0, 6, N'" + set_data.code_a + "', N'" + set_data.code_sh + "', N'" + set_data.code_b + "', N'" + set_data.code_da + "', N'" + set_data.code_dy + "')"
 
         Try
-            objDbfunctions.FunQry(sql, DataType.DataTable)
+            If Not objDbfunctions.funNonQry(sql) Then Throw New Exception(objDbfunctions.strerr)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub entegale_tagvim1402(ByVal code_dore As String, ByVal code_estekhdam As String)
@@ -54,8 +55,9 @@ Partial Public Class A_Frm_sal_mali
 
 
         Try
-            objDbfunctions.FunQry(sql, DataType.DataTable)
+            If Not objDbfunctions.funNonQry(sql) Then Throw New Exception(objDbfunctions.strerr)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
