@@ -161,7 +161,7 @@ Partial Public Class A_Frm_sal_mali
             name_sale_gabli = ""
             ComboBox1.SelectedItem = Nothing
             Dim dat_tak_sale_gabli As New DataTable
-            dat_tak_sale_gabli = objDbfunctions.FunQry("SELECT name from sal_mali where code in (select  max(code)  from p_sal_mali    where code < " & Val(Trim(TextBoxX1.Text)) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+            dat_tak_sale_gabli = objDbfunctions.FunQry("SELECT name from p_sal_mali where code in (select  max(code)  from p_sal_mali    where code < " & Val(Trim(TextBoxX1.Text)) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
             ComboBox1.Items.Clear()
             If dat_tak_sale_gabli.Rows.Count > 0 Then
                 ComboBox1.Text = Trim(dat_tak_sale_gabli.Rows(0).Item(0).ToString)
