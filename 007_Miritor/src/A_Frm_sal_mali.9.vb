@@ -33,8 +33,8 @@ Partial Public Class A_Frm_sal_mali
         End If
 
         If Trim(TextBoxX1.Text) <> "" Then
-            ' An exception skips the remaining assignments, but the default payments below still
-            ' run.
+            ' An exception shows the error and stops the selection before the default payments
+            ' below.
             Try
                 ' dt is filled only in the typed-code branch above, so row 0 is the matched year.
                 Frm_Main_payroll.ToolStripTextBox5.Text = "سال مالی :" & RTrim(dt.Rows(0).Item(0).ToString)
@@ -44,6 +44,8 @@ Partial Public Class A_Frm_sal_mali
                 ' The year number is the first four characters of shoro, read with Val.
                 DateSalentekhabi = Val(dt.Rows(0).Item(1).ToString)
             Catch ex As Exception
+                ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         Else
             Try
@@ -52,6 +54,8 @@ Partial Public Class A_Frm_sal_mali
                 set_data.setcodingavamelSharhdari()
                 DateSalentekhabi = Val(Mid(RTrim(DataGridView1.CurrentRow.Cells(2).Value), 1, 4))
             Catch ex As Exception
+                ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
@@ -68,6 +72,7 @@ Partial Public Class A_Frm_sal_mali
                     set_data.SabtPhishfarzPayُDehNew(dt2.Rows(i).Item(0).ToString.Trim, dt2.Rows(i).Item(1).ToString.Trim, dt2.Rows(i).Item(2).ToString.Trim, _
                                                 dt2.Rows(i).Item(3).ToString.Trim, dt2.Rows(i).Item(4).ToString.Trim)
                 Catch ex As Exception
+                    ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Next
         End If
