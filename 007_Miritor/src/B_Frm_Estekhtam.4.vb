@@ -36,14 +36,16 @@ Partial Public Class B_Frm_Estekhtam
         Try
 
             ' The linked deduction, benefit and obligation rows go first and the p_estekhdam row
-            ' goes last, so the type is not removed while rows still refer to it. Any exception
+            ' goes last, so the type is not removed while rows still refer to it. All four deletes
+            ' run as one batch in a single transaction, so a failure leaves every row in place and
             ' lands in the catch, which reports the type as in use.
-            objDbfunctions.FunQry("delete FROM p_kosorat_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+            Dim sqlDelete As String = "delete FROM p_kosorat_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ; "
 
-            objDbfunctions.FunQry("delete FROM p_mazaya_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete FROM p_taahodat_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+            sqlDelete &= "delete FROM p_mazaya_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ; "
+            sqlDelete &= "delete FROM p_taahodat_estekhdam_hesab where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ; "
 
-            objDbfunctions.FunQry("delete from p_estekhdam where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+            sqlDelete &= "delete from p_estekhdam where code_estekhdam ='" & Val(TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
+            If objDbfunctions.funNonQry(sqlDelete) = False Then Throw New Exception(objDbfunctions.strerr)
             ' Releases only this user's lock on this code, matching the row that edit_estekhdam
             ' inserts.
             objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
