@@ -148,6 +148,7 @@ Partial Public Class B_Frm_Estekhtam
             TextBox1.Text = Trim(DataGridView1.CurrentRow.Cells.Item(0).Value.ToString)
             DataGridView1.CurrentRow.Selected = True
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -458,7 +459,7 @@ Partial Public Class B_Frm_Estekhtam
 
     Private Sub c2_KeyDown(sender As Object, e As KeyEventArgs) Handles c2.KeyDown
         If e.KeyCode = Keys.Up Then
-            If c2.Checked = True Then
+            If c1.Checked = True Then
                 t5.Focus()
             Else
                 c1.Focus()
