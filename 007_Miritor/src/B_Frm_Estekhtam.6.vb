@@ -31,7 +31,7 @@ Partial Public Class B_Frm_Estekhtam
     Private Sub Co2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Co2.KeyDown
         If e.KeyCode = Keys.Left Then c6.Focus()
 
-        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Right Then t3.Focus()
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Right Then t21.Focus()
     End Sub
 
     ''' <summary>
