@@ -34,10 +34,10 @@ Partial Public Class B_Frm_Estekhtam
         End If
 
         Dim dt1 = New DataTable
-        ' Only the target's salary calculations for the current set_data scope are checked. Any
+        ' The target's salary calculations in every scope are checked, matching the deletes below. Any
         ' row with magdar above '0' blocks the paste, so already-calculated salaries keep the
         ' setup they were computed with.
-        dt1 = objDbfunctions.FunQry("select sal_jari,mah_jari from p_M_Mohasebe_Hogog where magdar>'0' and   code_estakhdam='" & code & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQry("select sal_jari,mah_jari from p_M_Mohasebe_Hogog where magdar>'0' and   code_estakhdam='" & code & "'  ", ClsFunction.DataType.DataTable)
 
 
         If dt1.Rows.Count > 0 Then
