@@ -139,7 +139,7 @@ Public Class B_Frm_Mashagel
         Dim dt As New DataTable
         Dim s As String = ""
         s = " SELECT code_shogl FROM p_ep_famil where code_shogl=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
-        s &= "union SELECT code_shogle FROM p_Ev_Ahkam_Moshakhasat where code_shogl=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
+        s &= "union SELECT code_shogle FROM p_Ev_Ahkam_Moshakhasat where code_shogle=N'" & SqlText(Trim(TextboxX_chekadAll3.Text)) & "'     "
         If s <> "" Then
             dt = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
