@@ -104,6 +104,9 @@ Public Class B_Frm_Poste_sazemani
             dt = CType(objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "پست فوق توسط کاربر دیگری حذف شده است.لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                NewRootToolStripButton.Enabled = True
+                TreeView1.Enabled = True
+                edit_mode = False
                 reset_kol()
                 Exit Sub
             End If
@@ -118,6 +121,9 @@ Public Class B_Frm_Poste_sazemani
             dt = CType(objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "واحد فوق توسط کاربر دیگری حذف شده است.لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                NewRootToolStripButton.Enabled = True
+                TreeView1.Enabled = True
+                edit_mode = False
                 reset_kol()
                 Exit Sub
             End If
@@ -163,7 +169,7 @@ Public Class B_Frm_Poste_sazemani
                 accessCmd1.ExecuteNonQuery()
             Catch SQLexc As SqlClient.SqlException
                 ' Recognised only by the exact message text, including the constraint name and the
-                ' database name; any other SQL error goes on to add the node.
+                ' database name; any other SQL error is shown and nothing is added.
                 If InStr(SQLexc.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_poste_sazemani_p_vahed_sazemani'. The conflict occurred in database 'Fensaro'") <> 0 Then
 
                     Pmsgbox.ShowMessage(1, "واحد فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -173,7 +179,8 @@ Public Class B_Frm_Poste_sazemani
                     F1_Frm_vahed_sazemani.Dispose()
                     Exit Sub
                 End If
-                Exit Try
+                Pmsgbox.ShowMessage(1, SQLexc.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
 
             End Try
 
@@ -338,6 +345,11 @@ Public Class B_Frm_Poste_sazemani
         Catch ex As Exception
 
         End Try
+        If TreeView1.SelectedNode Is Nothing OrElse Val(TreeView1.SelectedNode.Name) <> Val(sr) Then
+            Pmsgbox.ShowMessage(1, "لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            reset_kol()
+            Exit Sub
+        End If
         dt = CType(objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -440,7 +452,7 @@ Public Class B_Frm_Poste_sazemani
             Exit Sub
         End If
         Try
-            objDbfunctions.FunQry(" update p_poste_sazemani set flag='0'  where code_post = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry(" update p_poste_sazemani set flag='0'  where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
         Catch ex As Exception
         End Try
     End Sub
