@@ -47,8 +47,8 @@ Public Class B_Frm_Vahede_sazemani
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then Exit Sub
 
-        dt = objDbfunctions.FunQry(" SELECT nod_name FROM p_vahed_sazemani where nod_name = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", ClsFunction.DataType.DataTable)
-        If dt.Rows.Count > 0 And edit_mode = False Then
+        dt = objDbfunctions.FunQry(" SELECT nod_name FROM p_vahed_sazemani where nod_name = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    " & If(edit_mode, " and id <> '" & Val(Me.TreeView1.SelectedNode.Name) & "' ", ""), ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "واحد فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             TextBox2.Focus()
             Exit Sub
