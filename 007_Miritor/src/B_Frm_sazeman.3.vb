@@ -90,7 +90,7 @@ Partial Public Class B_Frm_sazeman
                         ' This matches SQL Server's message text for FK_p_sazeman_p_shobe. The
                         ' text covers the case where the branch was deleted after the check above
                         ' but before this save. The branch picker is then reopened. Any other
-                        ' SqlException falls through to the code after the Try.
+                        ' SqlException is shown and the form keeps the user's input.
                         If InStr(ex.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_sazeman_p_shobe'. The conflict occurred in database 'Chekad'") Then
                             Pmsgbox.ShowMessage(1, "شعبه فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             TextBox3.Focus()
@@ -99,6 +99,8 @@ Partial Public Class B_Frm_sazeman
                             F1_Frm_ShobeA.Dispose()
                             Exit Sub
                         End If
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                     ' The generated code is shown only for records entered with an empty code box.
                     If Trim(TextboxX_chekadAll7.Text) = "" Then
