@@ -98,9 +98,8 @@ Partial Public Class B_Frm_sazeman
                                           " and code_sh='" & CStr(set_data.code_sh) & "' and code_b='" & CStr(set_data.code_b) & "' and code_da='" & CStr(set_data.code_da) & "' and code_dy='" & CStr(set_data.code_dy) & "'  ", ClsFunction.DataType.DataTable)
                         set_sabt_edit_sazeman()
                         TextboxX_fensaroAll8.Focus()
-                        ' This lookup uses the trimmed text with quotes doubled, not Val, so "007"
-                        ' is matched as typed here, while p_sazeman lookups use 7.
-                        Dim codee As String = Trim(Me.TextboxX_fensaroAll7.Text).Replace("'", "''")
+                        ' This lookup uses Val like the p_sazeman lookups, so "007" is matched as 7.
+                        Dim codee As String = CStr(Val(Me.TextboxX_fensaroAll7.Text))
                         Dim cmdstr = " select code_sazeman as code_sazeman from p_av_moarefi_kosorat where code_sazeman='" & codee & "'  and code_a='" & CStr(set_data.code_a) & "' " & _
                                            " and code_sh='" & CStr(set_data.code_sh) & "' and code_b='" & CStr(set_data.code_b) & "' and code_da='" & CStr(set_data.code_da) & "' and code_dy='" & CStr(set_data.code_dy) & "'   " & _
                                            "union  select code_sazeman as code_sazeman from p_av_moarefi_taahodat where code_sazeman='" & codee & "'  and code_a='" & CStr(set_data.code_a) & "' " & _
