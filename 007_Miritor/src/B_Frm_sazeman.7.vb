@@ -321,7 +321,7 @@ Partial Public Class B_Frm_sazeman
             code_v2 = 0
 
         Else
-            If dt.Rows.Count > 1 Then
+            If dt.Rows.Count > 0 Then
                 TextBoxX2.Text = Trim(dt.Rows(0).Item(5).ToString)
                 code_g = Val(dt.Rows(0).Item(1).ToString)
                 code_k = Val(dt.Rows(0).Item(2).ToString)
