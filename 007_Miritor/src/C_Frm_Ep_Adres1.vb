@@ -99,6 +99,7 @@ Public Class C_Frm_Ep_Adres1
     End Sub
     Private Sub sabt_ep_adres()
         Dim co As Integer
+        Dim asli_update As Boolean = False
         ' This guard matters because F4 calls this routine directly without looking at the button.
         If SaveToolStripButton.Enabled = False Then
             Exit Sub
@@ -144,9 +145,9 @@ Public Class C_Frm_Ep_Adres1
                     If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق به عنوان آدرس اصلی درنظر گرفته شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then
                         CheckBox1.Checked = False
                     Else
-                        ' The other addresses lose their main flag here, before the insert or
-                        ' update below runs.
-                        ep_adres_qry("update p_ep_adres set adres_asli='0' where code_adres <>@code_adres and" & ep_adres_filter, CStr(Val(TextBox3.Text)))
+                        ' The other addresses lose their main flag once the insert or
+                        ' update below has succeeded.
+                        asli_update = True
                     End If
                 Else
                     If CheckBox1.Checked = False And Val(dt.Rows(0)(0).ToString) = Val(TextBox3.Text) Then
@@ -167,6 +168,10 @@ Public Class C_Frm_Ep_Adres1
                 ' A blank code means a new address numbered from max_code_adres. A typed code that
                 ' does not exist yet is inserted with that code as it stands.
                 If Trim(TextBox3.Text) = "" Then co = max_code_adres()
+                If co = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد جدیدی برای ثبت آدرس باقی نمانده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
                 ' The filter values are bound here with their own types, while
                 ' add_ep_adres_filter, used by the update branch, binds them as strings.
                 .CommandText = "insert into p_ep_adres(code_p, code_adres, onvan, adres_asli, code_keshvar, code_ostan, code_shahr,adres, tel1, tel2, mob1, mob2, fax1, fax2, code_posti, email, site,sabt ,  code_a, code_sh, code_b, code_da, code_dy)values(@code_p, @code_adres, @onvan, @adres_asli, @code_keshvar, @code_ostan, @code_shahr,@adres, @tel1, @tel2, @mob1, @mob2, @fax1, @fax2, @code_posti, @email, @site,@sabt ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
@@ -208,6 +213,7 @@ Public Class C_Frm_Ep_Adres1
             .Parameters.AddWithValue("@sabt", 1)
             Try
                 .ExecuteNonQuery()
+                If asli_update Then ep_adres_qry("update p_ep_adres set adres_asli='0' where code_adres <>@code_adres and" & ep_adres_filter, CStr(co))
                 ' The assigned code is reported only when no code was typed, because only then was
                 ' it chosen here.
                 If Trim(TextBox3.Text) = "" Then
@@ -225,6 +231,8 @@ Public Class C_Frm_Ep_Adres1
                     Frm_liste_shahrha.Dispose()
                     Exit Sub
                 End If
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
 
             End Try
             reset_ep_adres()
