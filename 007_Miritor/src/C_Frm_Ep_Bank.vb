@@ -214,6 +214,8 @@ Public Class C_Frm_Ep_Bank
                 F1_Frm_Sazeman.Dispose()
                 Exit Sub
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا")
+            Exit Sub
         End Try
         reset()
         Try
