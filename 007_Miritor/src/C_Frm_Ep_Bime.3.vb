@@ -17,6 +17,14 @@ Partial Public Class C_Frm_Ep_Bime
         Return table
     End Function
 
+    Private Sub execParamsTr(ByVal tr As SqlClient.SqlTransaction, ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cmd As New SqlClient.SqlCommand(sql, tr.Connection, tr)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
     ''' <summary>
     ''' Returns True only after the record is written; every validation failure or a "No" answer
     ''' exits with False.
@@ -141,13 +149,16 @@ Partial Public Class C_Frm_Ep_Bime
         End If
 
         If ShowMessage(1, "آیا می خواهید تمامی اطلاعات حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
+        Dim tr As SqlClient.SqlTransaction = Nothing
         Try
 
-            ' Child insurance tables are cleared before the p_ep_bime_sarbarg header row. Each
-            ' delete runs on its own, so one that fails leaves the earlier ones done.
-            qryParams("delete from p_ep_bime_Ejtemai where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5     ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
-            qryParams("delete from p_ep_bime_darmani where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5     ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
-            qryParams("delete from p_ep_bime_sarbarg where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5    ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
+            ' Child insurance tables are cleared before the p_ep_bime_sarbarg header row. All
+            ' deletes run in one transaction, so one that fails undoes the earlier ones.
+            tr = ClsFunction.setcon().BeginTransaction()
+            execParamsTr(tr, "delete from p_ep_bime_Ejtemai where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5     ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
+            execParamsTr(tr, "delete from p_ep_bime_darmani where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5     ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
+            execParamsTr(tr, "delete from p_ep_bime_sarbarg where code_p =@p0  and code_a=@p1  and code_sh=@p2 and code_b=@p3 and code_da=@p4 and code_dy=@p5    ", Trim(C_Frm_Etlate_persnel12.TextBox1.Text), code_a, code_sh, code_b, code_da, code_dy)
+            tr.Commit()
             reset()
 
 
@@ -155,6 +166,7 @@ Partial Public Class C_Frm_Ep_Bime
         Catch ex As Exception
             ' Any failure in the deletes or in reset() ends up here with the same "in use"
             ' message.
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             ShowMessage(1, " اطلاعات فوق استفاده شده و قابل حذف نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
