@@ -257,9 +257,9 @@ Partial Public Class C_Frm_Ep_Bime
             e.Handled = True
         End If
         If e.KeyCode = Keys.F4 Then
-            ' Unlike the Save button, F4 checks every type except 2. That includes types 3 and 4
+            ' Unlike the Save button, F4 checks every type except 2 and 4. That includes type 3
             ' and no selection.
-            If ComboBox2.SelectedIndex <> 2 And Trim(TextBoxX18.Text) = "" And DataGridView2.Rows.Count = 0 And DataGridView3.Rows.Count = 0 Then
+            If ComboBox2.SelectedIndex <> 2 And ComboBox2.SelectedIndex <> 4 And Trim(TextBoxX18.Text) = "" And DataGridView2.Rows.Count = 0 And DataGridView3.Rows.Count = 0 Then
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
