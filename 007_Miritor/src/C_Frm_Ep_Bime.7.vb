@@ -18,9 +18,10 @@ Partial Public Class C_Frm_Ep_Bime
                 ' ToolStripButton15 is disabled, or when ComboBox2 is not at index 0. And and Or
                 ' do not short-circuit, so every operand is always read.
                 If ToolStripButton12.Enabled = True And ToolStripButton15.Enabled = False Or ComboBox2.SelectedIndex <> 0 Then Exit Sub
-                ' CurrentRow is Nothing when the grid has no rows. That exception, and any query
-                ' or conversion error below, ends the load silently in the empty Catch, leaving
-                ' the fields as they were.
+                ' CurrentRow is Nothing when the grid has no rows; then there is nothing to load.
+                ' Any query or conversion error below ends the load in the Catch, which shows the
+                ' error and clears the fields.
+                If Me.DataGridView2.CurrentRow Is Nothing Then Exit Sub
                 Try
                     ' The row is looked up again before loading, so a grid row whose record no
                     ' longer matches the key clears the fields instead of showing stale data. The
@@ -61,7 +62,7 @@ Partial Public Class C_Frm_Ep_Bime
                                                & "'   ", ClsFunction.DataType.DataTable)
                     If dt.Rows.Count > 0 Then
                         ' These values are converted implicitly to Boolean and Integer. A null
-                        ' column throws, so any fields set before it keep the new values.
+                        ' column throws, and the Catch then clears the fields.
                         Me.CheckBox500.Checked = dt.Rows(0).Item(0)
                         Me.CheckBox50.Checked = dt.Rows(0).Item(1)
                         Me.CheckBox5.Checked = dt.Rows(0).Item(2)
@@ -75,13 +76,15 @@ Partial Public Class C_Frm_Ep_Bime
                     End If
                     Me.DataGridView2.CurrentRow.Selected = True
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    reset_tamin()
                 End Try
 
             Case "TabItem3"
                 ' Same precedence as the first tab: exits when ToolStripButton31 is enabled and
                 ' ToolStripButton34 disabled, or when ComboBox2 is not at index 1.
                 If ToolStripButton31.Enabled = True And ToolStripButton34.Enabled = False Or ComboBox2.SelectedIndex <> 1 Then Exit Sub
+                If DataGridView3.CurrentRow Is Nothing Then Exit Sub
                 Try
                     dt = objDbfunctions.FunQry("select tarikh_ejra FROM p_ep_bime_darmani where tarikh_ejra= '" _
                                                & SqlText(Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)) _
@@ -134,7 +137,8 @@ Partial Public Class C_Frm_Ep_Bime
                     TextBoxX17.Enabled = False
                     Me.DataGridView3.CurrentRow.Selected = True
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    reset_darmani()
                 End Try
         End Select
 
