@@ -206,7 +206,7 @@ Public Class C_Frm_Ep_Maliat
             sqlCmd.ExecuteNonQuery()
         Catch ex As SqlClient.SqlException
             ' Recognises the category foreign-key failure by the text of the server message. Any
-            ' other SqlException is also caught here, and the form still resets.
+            ' other SqlException is also caught here and its message is shown without resetting.
             If InStr(ex.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_ep_maliat_p_raste'. The conflict occurred in database 'Chekad'") <> 0 Then
 
                 PMsgBox.ShowMessage(1, "رسته فوق توسط کاربر دیگری حذف شده است", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -218,6 +218,8 @@ Public Class C_Frm_Ep_Maliat
                 F1_Frm_List0.Dispose()
                 Exit Sub
             End If
+            PMsgBox.ShowMessage(1, ex.Message, "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' reset reloads the grid. The current cell then moves to the last row, which is the latest
         ' date because dg_show orders by tarikh_ejra. When the grid is empty the index is -1 and
