@@ -35,7 +35,7 @@ Public Class C_Frm_Ep_Sayer1
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' The first nationality item needs no country, so the country box is cleared and disabled.
         If ComboBox2.SelectedIndex = 0 Then
-            Me.TextBoxX1.Enabled = False : TextBoxX1.Clear()
+            Me.TextBoxX1.Enabled = False : TextBoxX1.Clear() : code_keshvar = 0
         Else
             Me.TextBoxX1.Enabled = True
         End If
@@ -157,6 +157,8 @@ Public Class C_Frm_Ep_Sayer1
                     F1_Frm_keshva1.Dispose()
                     Exit Sub
                 End If
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
 
 
@@ -342,7 +344,7 @@ Public Class C_Frm_Ep_Sayer1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
-    Private Sub Form_Ep_Sayer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Ep_Sayer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ComboBox1.Focus()
     End Sub
     Private Sub deleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteToolStripButton.Click
