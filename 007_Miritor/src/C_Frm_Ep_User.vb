@@ -92,7 +92,7 @@ Public Class C_Frm_Ep_User
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
-    Private Sub Form_Ep_Sayer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Ep_Sayer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         tt1.Focus()
     End Sub
 
