@@ -180,6 +180,9 @@ Public Class C_Frm_Ep_famil
                 Pmsgbox.ShowMessage(1, "شغل فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 code_shogl = "" : TextBox9.Clear()
                 F1_Frm_List0.frm_name = "form_ep_famil_shogl" : TextBox9.Focus() : F1_Frm_List0.ShowDialog() : F1_Frm_List0.Dispose() : Exit Sub
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End If
         End Try
 
@@ -324,6 +327,8 @@ Public Class C_Frm_Ep_famil
             dt = objDbfunctions.FunQry("SELECT name_shogl from p_shogl where code_shogl=N'" & sql_str(code_shogl) & "' ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 TextBox9.Text = Trim(dt.Rows(0).Item(0).ToString)
+            Else
+                TextBox9.Clear()
             End If
 
         Else
