@@ -104,7 +104,7 @@ Public Class C_Frm_Ep_hesab
     Private Sub C_Frm_Ep_hesab_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         reset()
         t1.Focus()
-        dt = objDbfunctions.FunQry("SELECT *  from p_ep_hasab where code_p ='" & Trim(Miritor.C_Frm_Etlate_persnel12.TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT *  from p_ep_hasab where code_p ='" & Replace(Trim(Miritor.C_Frm_Etlate_persnel12.TextBox1.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Dim dt1 As New DataTable
             code_ghp = Val(dt.Rows(0)("code_ghp").ToString())
@@ -398,7 +398,7 @@ Public Class C_Frm_Ep_hesab
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
         If dt.Rows.Count > 0 Then
 
-            dt = objDbfunctions.FunQry("delete   from p_ep_hasab where code_p ='" & Trim(Miritor.C_Frm_Etlate_persnel12.TextBox1.Text) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("delete   from p_ep_hasab where code_p ='" & Replace(Trim(Miritor.C_Frm_Etlate_persnel12.TextBox1.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             reset()
         Else
 
@@ -469,7 +469,12 @@ Public Class C_Frm_Ep_hesab
         c.Parameters.AddWithValue("@code_t2alalhasabh", code_t2alalhasabh)
         c.Parameters.AddWithValue("@code_v1alalhasabh", code_v1alalhasabh)
         c.Parameters.AddWithValue("@code_v2alalhasabh", code_v2alalhasabh)
-        Try : c.ExecuteNonQuery() : Catch ex As Exception : End Try
+        Try
+            c.ExecuteNonQuery()
+        Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
         Try
             Dim i As Integer
             objDbfunctions.FunQry("  delete from p_ep_hasab_kosorat  where code_p ='" & Trim(Miritor.C_Frm_Etlate_persnel12.TextBox1.Text) & "'  and  code_a='" & code_a & "'  and  code_sh='" & code_sh & "' and  code_b='" & code_b & "' and  code_da='" & code_da & "' and  code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
