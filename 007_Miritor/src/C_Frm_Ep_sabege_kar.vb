@@ -227,6 +227,8 @@ Public Class C_Frm_Ep_sabege_kar
                 F1_Frm_poste_sazemani.Dispose()
                 Exit Sub
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' reset reloads the grid. The current cell is then placed on the grey last row without
         ' selection, so dg_select loads nothing.
