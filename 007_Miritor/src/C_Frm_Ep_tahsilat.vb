@@ -159,6 +159,7 @@ Public Class C_Frm_Ep_tahsilat
         ' Exactly one row per person should carry balatarin = 1. With none yet, this row is forced
         ' to be the highest. If another row holds it and this one is checked, the user confirms
         ' and every other row is cleared first.
+        Dim clear_others As Boolean = False
         dt = qry_personel("SELECT code_tahsil from p_ep_tahsilat where code_p = @code_p and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy    and balatarin='1' ")
         If dt.Rows.Count < 1 Then
             If CheckBox8.Checked = False Then
@@ -170,8 +171,8 @@ Public Class C_Frm_Ep_tahsilat
                 If (ShowMessage(1, "آیا می خواهید اطلاعات فوق به عنوان بالاترین مدرک درنظر گرفته شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No) Then
                     CheckBox8.Checked = False
                 Else
-                    ' The other rows are cleared here, before the insert or update below runs.
-                    qry_personel("update p_ep_tahsilat set balatarin='0' where code_tahsil <>'" & Val(TextBox3.Text) & "'  and code_p = @code_p and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy    ")
+                    ' The other rows are cleared after the insert or update below succeeds.
+                    clear_others = True
                 End If
             ElseIf CheckBox8.Checked = False And Val(dt.Rows(0)(0).ToString) = Val(TextBox3.Text) Then
                 ' This row is the current highest, so unchecking it would leave none; the flag is
@@ -231,6 +232,9 @@ Public Class C_Frm_Ep_tahsilat
         cmd.Parameters.AddWithValue("@sabt", 1)
         Try
             cmd.ExecuteNonQuery()
+            If clear_others Then
+                qry_personel("update p_ep_tahsilat set balatarin='0' where code_tahsil <>'" & COD & "'  and code_p = @code_p and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy    ")
+            End If
             ' Only an automatically assigned code is announced.
             If Trim(TextBox3.Text) = "" Then
                 ShowMessage(1, "اطلاعات فوق با کد " & COD & " ثبت شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -256,6 +260,9 @@ Public Class C_Frm_Ep_tahsilat
                 Frm_liste_shahrha.frm_name = "form_ep_tahsilat"
                 Frm_liste_shahrha.ShowDialog()
                 Frm_liste_shahrha.Dispose()
+                Exit Sub
+            Else
+                ShowMessage(1, ex.Message, "خطا")
                 Exit Sub
             End If
         End Try
