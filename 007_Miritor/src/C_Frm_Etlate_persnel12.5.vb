@@ -244,7 +244,9 @@ Partial Public Class C_Frm_Etlate_persnel12
             End If
             With PictureBox1
                 ' Image.FromFile keeps the file open while the image is shown.
+                Dim old_image As System.Drawing.Image = .Image
                 .Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+                If old_image IsNot Nothing Then old_image.Dispose()
                 .SizeMode = PictureBoxSizeMode.StretchImage
                 .BorderStyle = BorderStyle.Fixed3D
             End With
@@ -254,7 +256,9 @@ Partial Public Class C_Frm_Etlate_persnel12
     End Sub
 
     Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
+        Dim old_image As System.Drawing.Image = PictureBox1.Image
         PictureBox1.Image = Nothing
+        If old_image IsNot Nothing Then old_image.Dispose()
 
     End Sub
 
