@@ -248,8 +248,8 @@ Partial Class C_Frm_Etlate_persnel12
             ButtonX9.Visible = True
         End If
         reset_p()
-        ComboBox1.SelectedItem = 0
-        ComboBox2.SelectedItem = 0
+        If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
+        If ComboBox2.Items.Count > 0 Then ComboBox2.SelectedIndex = 0
     End Sub
 
     Private Sub ComboBox3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.Enter
