@@ -74,6 +74,8 @@ Partial Public Class C_Frm_Etlate_persnel12
                 Try
                     cmd_ins.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
 
