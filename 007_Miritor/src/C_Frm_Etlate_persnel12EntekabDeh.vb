@@ -105,10 +105,10 @@ Public Class C_Frm_Etlate_persnel12EntekabDeh
                                 + SqlStr(Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString)) _
                                 + "' as code_da,'" _
                                 + SqlStr(Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString)) _
-                                + "' as  code_dy  ", ClsFunction.DataType.DataTable)
+                                + "' as  code_dy  ", ClsFunction.DataType.[string])
             Else
-                ' Any error is caught and dropped. The grid is not reloaded, so its tick stays as
-                ' the user left it.
+                ' A failed insert or delete is shown and the grid is reloaded, so its tick matches
+                ' the stored links.
                 objDbfunctions.FunQry("  delete from  p_etlate_persnelDeh " _
                                       + "where   code_p='" _
                                       + SqlStr(Trim(C_Frm_Etlate_persnel12.TextBox1.Text)) _
@@ -122,10 +122,14 @@ Public Class C_Frm_Etlate_persnel12EntekabDeh
                                       + SqlStr(Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString)) _
                                       + "' and code_dy='" _
                                       + SqlStr(Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString)) _
-                                      + "'   ", ClsFunction.DataType.DataTable)
+                                      + "'   ", ClsFunction.DataType.[string])
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Try
+                bindata()
+            Catch
+            End Try
         End Try
 
     End Sub
@@ -149,20 +153,24 @@ Public Class C_Frm_Etlate_persnel12EntekabDeh
                         + "' as code_p, code_a,  code_sh, code_b,  code_da,  code_dy  from show_dehyari  as  a  " _
                         + " where  sabt='1' and code_dy not in (select code_dy from p_etlate_persnelDeh where a.code_da=code_da and  code_p='" _
                         + SqlStr(Trim(C_Frm_Etlate_persnel12.TextBox1.Text)) _
-                        + "')  ", ClsFunction.DataType.DataTable)
+                        + "')  ", ClsFunction.DataType.[string])
                 Else
                     ' Unticking removes every link of this employee, not just the rows in the
                     ' grid. Links to rows whose sabt is not '1' are removed too.
                     objDbfunctions.FunQry(" delete from  p_etlate_persnelDeh " _
                       + "where   code_p='" _
                               + SqlStr(Trim(C_Frm_Etlate_persnel12.TextBox1.Text)) _
-                      + "'   ", ClsFunction.DataType.DataTable)
+                      + "'   ", ClsFunction.DataType.[string])
                 End If
                 ' Reloads so the ticks match what was just written.
                 bindata()
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Try
+                bindata()
+            Catch
+            End Try
         End Try
 
     End Sub
