@@ -106,6 +106,11 @@ Public Class C_Frm_Reshte_tahsili
 
 
                 p = max_code_reshte()
+                If p = 0 Then
+                    ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextBox2.Focus()
+                    Exit Sub
+                End If
 
             End If
             cm.CommandText = "insert into p_reshte(code_reshte,name_reshte,sabt,flag ,  code_a, code_sh, code_b, code_da, code_dy)values(@code_reshte,@name_reshte,@sabt,@flag ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
