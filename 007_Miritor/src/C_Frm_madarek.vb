@@ -88,6 +88,11 @@ Public Class C_Frm_madarek
         If dt.Rows.Count < 1 Then
             If Trim(Me.TextBox1.Text) = "" Then
                 code_madrak = max_code_madrak()
+                If code_madrak = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextBox2.Focus()
+                    Exit Sub
+                End If
             End If
             cmd.CommandText = "insert into p_madrak(code_madrak,name_madrak,sabt,flag ,  code_a, code_sh, code_b, code_da, code_dy)" _
     & "values(@code_madrak,@name_madrak,@sabt,@flag ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
@@ -255,7 +260,7 @@ Public Class C_Frm_madarek
         If dt.Rows.Count > 0 Then
             TextBox2.Text = Trim(dt.Rows(0).Item(0).ToString)
         Else
-            If Val(Me.TextBox1.Text) > max_code_madrak() Then
+            If max_code_madrak() > 0 And Val(Me.TextBox1.Text) > max_code_madrak() Then
 
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_madrak() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox1.Clear()
