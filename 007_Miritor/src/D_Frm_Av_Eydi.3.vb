@@ -301,7 +301,7 @@ Partial Public Class D_Frm_Av_Eydi
         ' so one failure does not stop the rest.
         dts = objDbfunctions.FunQry("select code_estekhdam from p_estekhdam where code_estekhdam not in (select code_estekhdam from p_Eydi_estekhdam_hesab where name_Eydi=N'" & Replace(Trim(TextBoxX6.Text), "'", "''") & "')", ClsFunction.DataType.DataTable)
 
-        If dts.Rows.Count > 0 Then
+        If dts.Rows.Count > 0 AndAlso Trim(TextBoxX6.Text) <> "" Then
 
             For Each rws In dts.Rows
                 Dim cmd As New SqlClient.SqlCommand
