@@ -182,6 +182,8 @@ Partial Public Class D_Frm_Av_Eydi
                 ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Function
             End If
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+            Exit Function
         End Try
 
         ' After saving, the last row of DataGridView4 becomes current without being highlighted.
