@@ -213,7 +213,7 @@ Partial Public Class D_Frm_Av_Eydi
 
     Private Sub DataGridView3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
         ' Enter on the last row moves to Save only when saving is enabled.
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 AndAlso SaveToolStripButton.Enabled Then
             Me.ActiveControl = Me.BindingNavigator1
             SaveToolStripButton.Select()
         End If
