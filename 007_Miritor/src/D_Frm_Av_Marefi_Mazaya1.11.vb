@@ -36,6 +36,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             dt1 = objDbfunctions.FunQry(" select N'" & Replace(a, "'", "''") & "',N'" & Replace(c2, "'", "''") & "',N'" & Replace(b, "'", "''") & "',N'" & Replace(d, "'", "''") & "',N'" & Replace(y, "'", "''") & "' ", ClsFunction.DataType.DataTable)
         End If
 
+        Try
         If dt1.Rows.Count > 0 Then
             For i As Integer = 0 To dt1.Rows.Count - 1
                 set_data.code_a = dt1.Rows(i)(0).ToString
@@ -130,8 +131,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                 Catch ex As SqlException
                     ' These two checks match the SQL Server message text for the named foreign
                     ' keys. Renaming a constraint or the database stops the match. Any other
-                    ' SqlException is caught without a message, and the loop goes on with the next
-                    ' unit.
+                    ' SqlException shows its own message and stops the save.
                     If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_mazaya_khososiat_p_av_moarefi_mazaya'. The conflict occurred in database 'Fensaro', table 'p_av_moarefi_mazaya', column 'name_mazaya'.") <> 0 Then
                         Pmsgbox.ShowMessage(1, "مزایای فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Function
@@ -140,9 +140,12 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                         Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Function
                     End If
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
             Next
         End If
+        Finally
 
         ' Puts back the unit codes saved before the loop.
         set_data.code_a = a
@@ -150,6 +153,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         set_data.code_b = b
         set_data.code_da = d
         set_data.code_dy = y
+        End Try
 
 
         reset_khososiat()
@@ -204,11 +208,13 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Try
             ' Dependent rows go first and p_av_mazaya_khososiat last. Only salary rows with
             ' magdar='0' are removed, since rows with a positive magdar already blocked the delete
-            ' above. Any error in the chain shows the "issue date in use" message.
-            objDbfunctions.FunQry(" delete from p_M_Mohasebe_Hogog  where magdar='0' and  (name_amalkar = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')   and noe_amalkar like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  and olaviat='" & Val(TextboxX_fensaroAll1.Text) & "'      ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry(" delete FROM p_Ev_Etelaate_Mahane where  (name = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')  and code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and noe like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_avmazaya_mohasebat where  name_mazaya=N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam ='" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and code_khososiat='" & Val(TextboxX_fensaroAll1.Text) & "'     ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_av_mazaya_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_mazaya = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      ", ClsFunction.DataType.DataTable)
+            ' above. The deletes run in one transaction: any error in the chain undoes them all and
+            ' shows the "issue date in use" message.
+            objDbfunctions.FunQry(" begin tran begin try delete from p_M_Mohasebe_Hogog  where magdar='0' and  (name_amalkar = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')   and noe_amalkar like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  and olaviat='" & Val(TextboxX_fensaroAll1.Text) & "'      " & _
+            " delete FROM p_Ev_Etelaate_Mahane where  (name = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')  and code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and noe like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      " & _
+            " delete from p_avmazaya_mohasebat where  name_mazaya=N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam ='" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and code_khososiat='" & Val(TextboxX_fensaroAll1.Text) & "'     " & _
+            " delete from p_av_mazaya_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_mazaya = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      " & _
+            " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
             reset_khososiat()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, " تاریخ صدور فوق استفاده شده و قابل حذف نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
