@@ -56,7 +56,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
 
         ' Clearing sabt reopens the record. set_sabt_khososiat then reads the flag back, so the
         ' controls follow the stored value.
-        objDbfunctions.FunQry(" update p_av_mazaya_khososiat set sabt='0' where  code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_mazaya = N'" & Trim(TextBoxX9.Text).Replace("'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString()) & "' ", ClsFunction.DataType.DataTable)
+        objDbfunctions.FunQry(" update p_av_mazaya_khososiat set sabt='0' where  code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_mazaya = N'" & Trim(TextBoxX9.Text).Replace("'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString()) & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         set_sabt_khososiat()
         TextBoxX10.Focus()
 
