@@ -255,7 +255,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
     Private Sub DataGridView3_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyUp
         If e.KeyCode = Keys.Escape Then
         Else
-            If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled = True And SaveToolStripButton.Visible = True Then
+            If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled = True And SaveToolStripButton.Visible = True AndAlso DataGridView3.CurrentRow IsNot Nothing Then
                 dt = objDbfunctions.FunQry("SELECT code_estekhdam FROM p_estekhdam where code_estekhdam ='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count < 1 Then
                     Pmsgbox.ShowMessage(1, "کد استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -389,7 +389,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
     End Sub
 
     Private Sub DataGridView3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled = True Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled = True Then
 
             Me.ActiveControl = BindingNavigator1
             Me.SaveToolStripButton.Select()
