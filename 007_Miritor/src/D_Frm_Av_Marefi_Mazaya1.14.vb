@@ -194,10 +194,11 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                 End If
             Next
 
-            ' All inserts for every ticked row go out in one FunQry call. An exception while the
+            ' All inserts for every ticked row go out in one FunQry call, in one transaction: a
+            ' failure undoes the whole batch and its message is shown. An exception while the
             ' batch is being built leaves the database untouched.
             If strsql <> "" Then
-                objDbfunctions.FunQry(strsql, ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" begin tran begin try " & strsql & " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
             End If
 
             dg_show_estekhdam()
@@ -206,8 +207,8 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             IdEstekhdamCopy = ""
             IdKhososiyatCoy = ""
         Catch ex As Exception
-            ' Every exception in the paste shows this same row-selection message.
-            Pmsgbox.ShowMessage(MessageType.Cros, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ' Every exception in the paste shows this row-selection message followed by the exception text.
+            Pmsgbox.ShowMessage(MessageType.Cros, "لطفا ردیف مورد نظر را انتخاب نمایید" & vbCrLf & ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
