@@ -63,7 +63,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             Dim dt8 As New DataTable
             ' For each employee, takes only the latest settings row of the source benefit, the one
             ' with the highest code_makhfi. These rows drive both the checks and the inserts.
-            dt8 = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_mazaya_khososiat as a  where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and  code_makhfi in (select max(code_makhfi) from p_av_mazaya_khososiat where  name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
+            dt8 = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_mazaya_khososiat as a  where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  code_makhfi in (select max(code_makhfi) from p_av_mazaya_khososiat where  name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ) ", ClsFunction.DataType.DataTable)
             If dt8.Rows.Count > 0 Then
 
 
@@ -177,10 +177,11 @@ pppo40:
 
                 End If
             Next
-            ' All inserts go to the database as one batch in a single call. Nothing is sent when
-            ' no statement was built.
+            ' All inserts go to the database as one batch in a single call, in one transaction: a
+            ' failure undoes the whole batch and its message is shown. Nothing is sent when no
+            ' statement was built.
             If hjk <> "" Then
-                objDbfunctions.FunQry(hjk, ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry(" begin tran begin try " & hjk & " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
             End If
 
             ' Clearing the copy buffer means another paste needs a new copy.
@@ -189,7 +190,7 @@ pppo40:
             NoeMazayaCopy = ""
 
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
