@@ -187,13 +187,14 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                         sql.Parameters.AddWithValue("@code_b", set_data.code_b)
                         sql.Parameters.AddWithValue("@code_da", set_data.code_da)
                         sql.Parameters.AddWithValue("@code_dy", set_data.code_dy)
-                        ' Linked account rows are rewritten only when one of code_g, code_k,
-                        ' code_m, code_t or code_t2 differs from grid cells 5 to 9 of the current
-                        ' row. A change in code_v1, code_v2 or code_m1 to code_m3 alone is not
+                        ' Linked account rows are rewritten only when the name was changed or one
+                        ' of code_g, code_k, code_m, code_t or code_t2 differs from grid cells 5 to
+                        ' 9 of the current row. A change in code_v1, code_v2 or code_m1 to code_m3 alone is not
                         ' pushed to p_mazaya_estekhdam_hesab. This branch reads
                         ' DataGridView2.CurrentRow.
-                        If code_g <> Val(DataGridView2.CurrentRow.Cells(5).Value.ToString) Or code_k <> Val(DataGridView2.CurrentRow.Cells(6).Value.ToString) Or code_m <> Val(DataGridView2.CurrentRow.Cells(7).Value.ToString) Or code_t <> Val(DataGridView2.CurrentRow.Cells(8).Value.ToString) Or code_t2 <> Val(DataGridView2.CurrentRow.Cells(9).Value.ToString) Then
-                            Dim upd As New SqlCommand("update p_mazaya_estekhdam_hesab set code_m1=@code_m1,code_m2=@code_m2,code_m3=@code_m3, code_v1=@code_v1,code_v2=@code_v2,code_t2=@code_t2,code_t=@code_t,code_m=@code_m, code_k=@code_k, code_g=@code_g where name_mazaya=@name_mazaya    and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   ", setcon())
+                        If Trim(TextBox2.Tag) <> Trim(TextBox2.Text) Or code_g <> Val(DataGridView2.CurrentRow.Cells(5).Value.ToString) Or code_k <> Val(DataGridView2.CurrentRow.Cells(6).Value.ToString) Or code_m <> Val(DataGridView2.CurrentRow.Cells(7).Value.ToString) Or code_t <> Val(DataGridView2.CurrentRow.Cells(8).Value.ToString) Or code_t2 <> Val(DataGridView2.CurrentRow.Cells(9).Value.ToString) Then
+                            Dim upd As New SqlCommand("update p_mazaya_estekhdam_hesab set name_mazaya=@name_new, code_m1=@code_m1,code_m2=@code_m2,code_m3=@code_m3, code_v1=@code_v1,code_v2=@code_v2,code_t2=@code_t2,code_t=@code_t,code_m=@code_m, code_k=@code_k, code_g=@code_g where name_mazaya=@name_mazaya    and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   ", setcon())
+                            upd.Parameters.AddWithValue("@name_new", Trim(TextBox2.Text))
                             upd.Parameters.AddWithValue("@code_m1", code_m1)
                             upd.Parameters.AddWithValue("@code_m2", code_m2)
                             upd.Parameters.AddWithValue("@code_m3", code_m3)
@@ -270,7 +271,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
     End Function
 
     ''' <summary>
-    ''' Blocks deletion when the name typed in the box appears in p_av_mazaya_khososiat. That lookup
+    ''' Blocks deletion when the loaded name (Tag) appears in p_av_mazaya_khososiat. That lookup
     ''' is not limited to any unit.
     ''' </summary>
     Private Function delete_chek() As Boolean
@@ -280,7 +281,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         sql = "SELECT name_mazaya FROM p_av_mazaya_khososiat where name_mazaya=@name_mazaya   "
         If sql <> "" Then
             Dim cmd As New SqlCommand(sql, setcon())
-            cmd.Parameters.AddWithValue("@name_mazaya", Trim(TextBox2.Text))
+            cmd.Parameters.AddWithValue("@name_mazaya", Trim(TextBox2.Tag))
             Using da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
             End Using
