@@ -77,11 +77,12 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
                         Cmd_me.Parameters.AddWithValue("@code_m1", code_m1)
                         Cmd_me.Parameters.AddWithValue("@code_m2", code_m2)
                         Cmd_me.Parameters.AddWithValue("@code_m3", code_m3)
-                        ' A failed insert is ignored and the loop goes on with the next type.
+                        ' A failed insert is reported and the loop goes on with the next type.
                         Try
                             Cmd_me.ExecuteNonQuery()
 
                         Catch ex As Exception
+                            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
                     Next
                 End If
