@@ -112,6 +112,8 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 F1_Frm_Sazeman.ShowDialog() : F1_Frm_Sazeman.Dispose()
                 Exit Function
             End If
+            Pmsgbox.ShowMessage(1, exep.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Function
         End Try
         ' Disabling Save makes a repeated call stop at the guard above.
         SaveToolStripButton.Enabled = False
@@ -241,8 +243,8 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             editToolStripButton.Enabled = False
             NewToolStripButton.Enabled = True
             TextBox2.Enabled = True
-            ComboBox6.Enabled = False
-            If set_narmafzar.NoeMali <> 0 Then TextBoxX3.Enabled = False Else TextBoxX3.Enabled = False
+            ComboBox6.Enabled = True
+            If set_narmafzar.NoeMali <> 0 Then TextBoxX3.Enabled = True Else TextBoxX3.Enabled = False
             TextBoxX9.Enabled = False
         End If
     End Sub
