@@ -22,12 +22,11 @@ Public Class Form_sarreside_ch_ma
             d = Val(dtab1.Rows(0)(0).ToString)
 
 
-            ' Mid reads the date as text, so this depends on the current culture. The first ten
-            ' characters must be the date and characters 9-10 the day, as in a
-            ' four-digit-year-first format such as 2-digit-padded yyyy/MM/dd.
-            dat1 = Mid(DateAdd(DateInterval.Day, d, Now), 1, 10)
-            dat2 = Mid(DateAdd(DateInterval.Day, d, Now), 9, 2)
-            dat3 = Form_main.MiladiToShamsi(Year(dat1), Month(dat1), Val(dat2))
+            ' Year, month and day all come from the same date value, whatever the culture.
+            Dim due As Date = DateAdd(DateInterval.Day, d, Now)
+            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
+            dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
 
 
             ' A zero or negative offset skips the query, leaving the grid empty and the totals
