@@ -6,7 +6,7 @@ Public Class Form_zamayemD1
     Dim dt As New DataTable
     Dim Buffer As String = ""
     Private Sub Form_zamayemA_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        For i As Integer = 0 To (GridEX1.RowCount - 1)
+        For i As Integer = 0 To (dt.Rows.Count - 1)
             Dim Img() As Byte
             Dim readPath As String = Buffer & "\temp\" & Fensaro.set_data.IdKarbar & "\" & (code_sform) & " - " & Trim((dt.Rows(i).Item(3).ToString)) & " - " & Trim((dt.Rows(i).Item(0).ToString)) & "." & Trim((dt.Rows(i).Item(2).ToString))
             If Not IsInsideFolder(Buffer & "\temp\" & Fensaro.set_data.IdKarbar, readPath) Then Continue For
@@ -24,7 +24,7 @@ Public Class Form_zamayemD1
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         Next
     End Sub
@@ -140,7 +140,7 @@ Public Class Form_zamayemD1
                 Call dg_name_show()
             End If
         Catch ex As Exception
-
+            Call Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Sub dg_name_show()
@@ -202,7 +202,7 @@ Public Class Form_zamayemD1
     Private Sub Form_zamayemA_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Buffer = System.Environment.CurrentDirectory
         Try
-            System.IO.Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "temp\" & Fensaro.set_data.IdKarbar & "\" & Fensaro.set_data.IdKarbar)
+            System.IO.Directory.CreateDirectory(Buffer & "\temp\" & Fensaro.set_data.IdKarbar)
         Catch ex As Exception
 
         End Try
