@@ -185,4 +185,43 @@ Public Class DefinitionTests
         Assert.Equal(13, listed)
         Assert.Equal("1", Sql("select code2 from pish_farz where salmali=@p0 and r=1 and code1=101", CInt(Year)).ToString().Trim())
     End Sub
+    <Fact>
+    Public Sub RenamingAnItemLeavesTheSameCodesOfAnotherYearAsTheyWere()
+        Records.Base()
+        Sql("delete from kala where salmali in (@p0, @p1)", CInt(Year), CInt(Year) - 1)
+        Sql("delete from groh_kala where salmali=@p0", CInt(Year))
+        Sql("delete from vahed_kala where salmali=@p0", CInt(Year))
+        ' The year before holds item 1 of group 2, the desk, under the same codes.
+        Sql("insert into kala (code1, code2, name2, vahad, salmali, code_k) values ('2', '1', @p0, @p1, @p2, 21)", "میز", "عدد", CInt(Year) - 1)
+        Dim seen As New List(Of String)
+        Dim t = Answer(seen)
+        Try
+            Within(Of Form_vahad_kala_a)(Sub() Item(Main, "vahad_kala").PerformClick(),
+                Sub(f)
+                    SetText(f, "TextBox1", "عدد")
+                    Run(f, "Button1_Click", Nothing, EventArgs.Empty)
+                End Sub)
+            Within(Of Form_tarif_kala_a)(Sub() Item(Main, "tarif_kala").PerformClick(),
+                Sub(f)
+                    Tab(f, "TabItem1")
+                    SetText(f, "TextBox1", "2")
+                    SetText(f, "TextBox2", "اثاثیه")
+                    CType(Member(f, "ComboBox2"), ComboBox).SelectedIndex = 1
+                    Click(f, "SaveToolStripButton")
+                    ' The item is saved for this year, then saved again under a new name.
+                    For Each name In {"میز", "میز تحریر"}
+                        Tab(f, "TabItem2")
+                        SetText(f, "TextBox5", "2")
+                        SetText(f, "TextBox7", "1")
+                        SetText(f, "TextBox6", name)
+                        CType(Member(f, "ComboBox1"), ComboBox).Text = "عدد"
+                        Click(f, "SaveToolStripButton")
+                    Next
+                End Sub)
+        Finally
+            t.Stop()
+        End Try
+        Assert.True("میز تحریر" = CStr(Sql("select rtrim(name2) from kala where salmali=@p0 and code1='2' and code2='1'", CInt(Year))), String.Join(" / ", seen))
+        Assert.Equal("میز", CStr(Sql("select rtrim(name2) from kala where salmali=@p0 and code1='2' and code2='1'", CInt(Year) - 1)))
+    End Sub
 End Class
