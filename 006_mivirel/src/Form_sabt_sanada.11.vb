@@ -68,8 +68,11 @@ Partial Public Class Form_sabt_sanada
 
             End If
 
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             Dim cmdinsert11 As New SqlCommand
             cmdinsert11.Connection = Form_voroda.con
+            cmdinsert11.Transaction = tr
             cmdinsert11.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)"
             ' The header and lines take the fiscal year from Form_main.TextBox5, while the lookups
             ' and the invoice update use codesalmali. Both must name the same year, or the voucher
@@ -81,9 +84,8 @@ Partial Public Class Form_sabt_sanada
             cmdinsert11.Parameters.AddWithValue("@taraz", False)
             cmdinsert11.Parameters.AddWithValue("@sabt", False)
             cmdinsert11.Parameters.AddWithValue("@sabt_gati", False)
-            ' The header goes in before any line. Each insert below runs as a separate command
-            ' with no shared transaction, so an exception partway through keeps the rows already
-            ' written.
+            ' The header goes in before any line, and one transaction spans the inserts and the
+            ' invoice update. An exception partway through rolls back the rows already written.
             cmdinsert11.ExecuteNonQuery()
 
             ' Three layouts follow. The first two apply when CheckBox1 is unchecked, and the
@@ -102,6 +104,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert0 As New SqlCommand
                         cmdinsert0.Connection = Form_voroda.con
+                        cmdinsert0.Transaction = tr
                         cmdinsert0.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert0.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert0.Parameters.AddWithValue("@code_s", code_s)
@@ -126,6 +129,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_1 As New SqlCommand
                         cmdinsert_1.Connection = Form_voroda.con
+                        cmdinsert_1.Transaction = tr
                         cmdinsert_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_1.Parameters.AddWithValue("@code_s", code_s)
@@ -149,6 +153,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_2 As New SqlCommand
                         cmdinsert_2.Connection = Form_voroda.con
+                        cmdinsert_2.Transaction = tr
                         cmdinsert_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_2.Parameters.AddWithValue("@code_s", code_s)
@@ -170,6 +175,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cmdinsert3 As New SqlCommand
                     cmdinsert3.Connection = Form_voroda.con
+                    cmdinsert3.Transaction = tr
                     cmdinsert3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert3.Parameters.AddWithValue("@code_s", code_s)
@@ -193,6 +199,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_ksvjash_1 As New SqlCommand
                         cmdinsert_ksvjash_1.Connection = Form_voroda.con
+                        cmdinsert_ksvjash_1.Transaction = tr
                         ' This insert lists code2 and, like the matching TextBox21 lines in the
                         ' other layouts, fills it from the fourth character onward.
                         cmdinsert_ksvjash_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
@@ -220,6 +227,7 @@ Partial Public Class Form_sabt_sanada
                     ' balanced. TextBox4 is debited at r 1 and credited at r 4, TextBox10 at r 2
                     ' and r 5, and TextBox24 at r 3 and r 6. No discount line is written here.
                     cmdinsert0.Connection = Form_voroda.con
+                    cmdinsert0.Transaction = tr
                     cmdinsert0.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert0.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert0.Parameters.AddWithValue("@code_s", code_s)
@@ -243,6 +251,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_2 As New SqlCommand
                         cmdinsert_2.Connection = Form_voroda.con
+                        cmdinsert_2.Transaction = tr
                         cmdinsert_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_2.Parameters.AddWithValue("@code_s", code_s)
@@ -266,6 +275,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_2 As New SqlCommand
                         cmdinsert_2.Connection = Form_voroda.con
+                        cmdinsert_2.Transaction = tr
                         cmdinsert_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_2.Parameters.AddWithValue("@code_s", code_s)
@@ -287,6 +297,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cmdinsert3 As New SqlCommand
                     cmdinsert3.Connection = Form_voroda.con
+                    cmdinsert3.Transaction = tr
                     cmdinsert3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert3.Parameters.AddWithValue("@code_s", code_s)
@@ -307,6 +318,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_ksvjash_2 As New SqlCommand
                         cmdinsert_ksvjash_2.Connection = Form_voroda.con
+                        cmdinsert_ksvjash_2.Transaction = tr
                         cmdinsert_ksvjash_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_ksvjash_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_ksvjash_2.Parameters.AddWithValue("@code_s", code_s)
@@ -330,6 +342,7 @@ Partial Public Class Form_sabt_sanada
                         '-------------insert rcord
                         Dim cmdinsert_ksvjash_2 As New SqlCommand
                         cmdinsert_ksvjash_2.Connection = Form_voroda.con
+                        cmdinsert_ksvjash_2.Transaction = tr
                         cmdinsert_ksvjash_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmdinsert_ksvjash_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         cmdinsert_ksvjash_2.Parameters.AddWithValue("@code_s", code_s)
@@ -358,6 +371,7 @@ Partial Public Class Form_sabt_sanada
                     '-------------insert rcord
                     Dim cmdinsert_takhfif As New SqlCommand
                     cmdinsert_takhfif.Connection = Form_voroda.con
+                    cmdinsert_takhfif.Transaction = tr
                     cmdinsert_takhfif.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert_takhfif.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert_takhfif.Parameters.AddWithValue("@code_s", code_s)
@@ -381,6 +395,7 @@ Partial Public Class Form_sabt_sanada
                     '-------------insert rcord
                     Dim cmdinsert_1 As New SqlCommand
                     cmdinsert_1.Connection = Form_voroda.con
+                    cmdinsert_1.Transaction = tr
                     cmdinsert_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert_1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert_1.Parameters.AddWithValue("@code_s", code_s)
@@ -404,6 +419,7 @@ Partial Public Class Form_sabt_sanada
                     '-------------insert rcord
                     Dim cmdinsert_2 As New SqlCommand
                     cmdinsert_2.Connection = Form_voroda.con
+                    cmdinsert_2.Transaction = tr
                     cmdinsert_2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmdinsert_2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmdinsert_2.Parameters.AddWithValue("@code_s", code_s)
@@ -425,6 +441,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim cmdinsert3 As New SqlCommand
                 cmdinsert3.Connection = Form_voroda.con
+                cmdinsert3.Transaction = tr
                 cmdinsert3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                 cmdinsert3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 cmdinsert3.Parameters.AddWithValue("@code_s", code_s)
@@ -447,6 +464,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim cmdinsert_ksvjash_1 As New SqlCommand
                     cmdinsert_ksvjash_1.Connection = Form_voroda.con
+                    cmdinsert_ksvjash_1.Transaction = tr
                     ' This version lists code2 and fills it from TextBox21, as the r 5 insert in
                     ' the first layout does.
                     cmdinsert_ksvjash_1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
@@ -469,6 +487,7 @@ Partial Public Class Form_sabt_sanada
 
             Dim cmdupdate_for_f As New SqlCommand
             cmdupdate_for_f.Connection = Form_voroda.con
+            cmdupdate_for_f.Transaction = tr
             ' This links the invoice to its voucher by storing code_s in factor_forosh1.sanad. The
             ' invoice is matched by number and fiscal year, and it runs only after every voucher
             ' line is written.
@@ -481,6 +500,12 @@ Partial Public Class Form_sabt_sanada
             cmdupdate_for_f.Parameters.AddWithValue("@salmali", codesalmali)
 
             cmdupdate_for_f.ExecuteNonQuery()
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             ' Shows the new voucher number on the invoice form. The value is not read back from
             ' sanad1.
             Form_factor_forosh_a.TextBox9.Text = code_s
