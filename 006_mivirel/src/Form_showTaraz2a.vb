@@ -428,15 +428,15 @@ Public Class Form_showTaraz2a
                 cmd.Parameters.AddWithValue("@mab_bas_g", 0)
                 cmd.Parameters.AddWithValue("@mab_bad_j", 0)
                 cmd.Parameters.AddWithValue("@mab_bas_j", 0)
-                ' Credit balances keep their minus sign. For example, a sum of -300 stores
-                ' mab_bad_m 0 and mab_bas_m -300.
+                ' Credit balances are stored without their minus sign, as the grid shows them.
+                ' For example, a sum of -300 stores mab_bad_m 0 and mab_bas_m 300.
                 If Val(dtab_g.Rows(i)(3).ToString()) > 0 Then
                     cmd.Parameters.AddWithValue("@mab_bad_m", Val(dtab_g.Rows(i)(3).ToString()))
                     cmd.Parameters.AddWithValue("@mab_bas_m", 0)
 
                 Else
                     cmd.Parameters.AddWithValue("@mab_bad_m", 0)
-                    cmd.Parameters.AddWithValue("@mab_bas_m", Val(dtab_g.Rows(i)(3).ToString()))
+                    cmd.Parameters.AddWithValue("@mab_bas_m", Math.Abs(Val(dtab_g.Rows(i)(3).ToString())))
 
                 End If
                 cmd.ExecuteNonQuery()
