@@ -79,6 +79,9 @@ Partial Public Class Form_search_sanad_kol_a
                         ' ShowDialog blocks, so vouchers are shown one at a time. The next sum is
                         ' not computed until the viewer closes.
                         Form_gozaresh.ShowDialog()
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                        R.Close()
+                        R.Dispose()
                     Next
                 End If
 
@@ -115,6 +118,9 @@ Partial Public Class Form_search_sanad_kol_a
                             R.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & t
                             Form_gozaresh.CrystalReportViewer1.ReportSource = R
                             Form_gozaresh.ShowDialog()
+                            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                            R.Close()
+                            R.Dispose()
                         Next
                     End If
 
@@ -151,6 +157,9 @@ Partial Public Class Form_search_sanad_kol_a
                                 R.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & t
                                 Form_gozaresh.CrystalReportViewer1.ReportSource = R
                                 Form_gozaresh.ShowDialog()
+                                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                                R.Close()
+                                R.Dispose()
                             Next
                         End If
 
@@ -196,6 +205,9 @@ Partial Public Class Form_search_sanad_kol_a
                                 R.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and  {sanad_1.date} in '" & Trim(TextBox23.Text) & "' to '" & Trim(TextBox20.Text) & "' and {sanad_1.sabt} =true "
                                 Form_gozaresh.CrystalReportViewer1.ReportSource = R
                                 Form_gozaresh.ShowDialog()
+                                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                                R.Close()
+                                R.Dispose()
                             End If
 
                         End If
