@@ -54,11 +54,10 @@ Partial Public Class A_Frm_Etelaate_Maliat
                     Pmsgbox.ShowMessage(1, "لطفا کد ملی را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     TextboxX_fensaroAll11.Focus()
                     Exit Sub
-                ElseIf Val(TextboxX_fensaroAll11.Text) < 1000000000 Or Val(TextboxX_fensaroAll11.Text) > 9999999999 Then
+                ElseIf Not IsTenDigitCode(TextboxX_fensaroAll11.Text) Then
 
-                    ' Reached when the value Val reads is outside 1000000000 to 9999999999, which
-                    ' means not ten digits with a nonzero first digit. A code starting with zero,
-                    ' such as 0012345678, reads as 12345678 and is rejected here.
+                    ' Reached when the code is not exactly ten digits. A code starting with zero,
+                    ' such as 0012345678, passes.
                     Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     TextboxX_fensaroAll11.Focus()
                     Exit Sub
