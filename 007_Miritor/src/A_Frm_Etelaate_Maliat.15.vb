@@ -354,9 +354,9 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
 
     Private Sub TextboxX_fensaroAll11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextboxX_fensaroAll11.TextChanged
-        ' Val returns 0 for non-numeric text, so such text is cleared along with any value below
-        ' 1.
-        If Val(TextboxX_fensaroAll11.Text) < 1 Then
+        ' Val returns 0 for non-numeric text, so such text is cleared. Digits are kept, so a
+        ' national code may begin with zero.
+        If Val(TextboxX_fensaroAll11.Text) < 1 And Not IsNumeric(TextboxX_fensaroAll11.Text) Then
             Me.TextboxX_fensaroAll11.Clear()
 
         End If
