@@ -313,8 +313,8 @@ Public Class A_Frm_Bank
 
     ''' <summary>
     ''' Chooses the form state for the code in the code box. A stored row marked sabt or flag is
-    ''' shown read-only with Edit enabled. A stored row with neither set goes straight to edit mode.
-    ''' An unknown code opens new-entry mode.
+    ''' shown read-only with Edit enabled. A stored row with neither set is editable, with the code
+    ''' box left open. An unknown code opens new-entry mode.
     ''' </summary>
     Private Sub set_sabt()
         dt = objDbfunctions.FunQry("SELECT sabt,flag FROM p_bank where code_bank ='" & Val(TextboxX_chekadAll1.Text) & "'", ClsFunction.DataType.DataTable)
@@ -332,6 +332,7 @@ Public Class A_Frm_Bank
                 NewToolStripButton.Enabled = True
             Else
                 set_sabt_edit()
+                TextboxX_chekadAll1.Enabled = True
             End If
             ' This runs after the detail fields are loaded, because it reads the ledger codes set
             ' by the code box's TextChanged. When sanad2 holds rows for this ledger account with
