@@ -90,8 +90,8 @@ Partial Public Class A_Frm_Etelaate_Bime
 
     ''' <summary>
     ''' Picks the form mode from the stored row. If sabt or flag is set, the form is read-only with
-    ''' edit/new enabled. If neither is set, it is in edit mode. If no row exists, it is in
-    ''' new-entry mode, where delete is off.
+    ''' edit/new enabled. If neither is set, it is editable with the code box left open. If no row
+    ''' exists, it is in new-entry mode, where delete is off.
     ''' </summary>
     Private Sub set_sabt_kargah()
 
@@ -113,6 +113,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 newToolStripButton1.Enabled = True
             Else
                 set_sabt_edit_kargah()
+                Me.TextboxX_chekadAll9.Enabled = True
             End If
         Else
             Me.TextboxX_chekadAll9.Enabled = True
