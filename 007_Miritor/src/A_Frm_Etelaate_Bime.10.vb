@@ -187,6 +187,7 @@ Partial Public Class A_Frm_Etelaate_Bime
             Else
                 ' The row exists but is not locked, so it opens in the edit layout.
                 set_sabt_edit_khadamat_darmani()
+                TextboxX_chekadAll5.Enabled = True
             End If
         Else
             ' No row has this date, so this is the new-entry layout. Delete and Edit stay off
