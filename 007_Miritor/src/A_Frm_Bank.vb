@@ -187,7 +187,7 @@ Public Class A_Frm_Bank
         dt = objDbfunctions.FunQry("SELECT code_bank FROM p_bank where code_bank ='" & code & "'", ClsFunction.DataType.DataTable)
         cmd = New Data.SqlClient.SqlCommand
         cmd.Connection = ClsFunction.setcon
-        If dt.Rows.Count < 1 Then
+        If dt.Rows.Count < 1 Or Trim(TextboxX_chekadAll1.Text) = "" Then
             If Trim(TextboxX_chekadAll1.Text) = "" Then
                 code = max_code()
             End If
