@@ -94,7 +94,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
             i = Val(TextboxX_fensaroAll7.Text)
             Dim cmd As New SqlClient.SqlCommand
             ' Whether this code already exists in the scope decides between insert and update. An
-            ' empty code field reads as 0 here.
+            ' empty code field always inserts.
             dt = objDbfunctions.FunQry("SELECT code_etelaat FROM p_etelaate_maliat where code_etelaat ='" & Val(TextboxX_fensaroAll7.Text) & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
 
@@ -102,7 +102,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
                 .Connection = ClsFunction.setcon()
                 ' A typed code that does not exist yet is inserted with that exact code. Only an
                 ' empty field takes the next number from max_code_etelaat.
-                If dt.Rows.Count < 1 Then
+                If dt.Rows.Count < 1 Or Trim(TextboxX_fensaroAll7.Text) = "" Then
                     If Trim(TextboxX_fensaroAll7.Text) = "" Then
                         i = max_code_etelaat()
                     End If
