@@ -5,9 +5,9 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
     ''' <summary>
     ''' Validates the tax table in a fixed order: row still present, issue date, effective date,
-    ''' open flag, period start, name, and tax group. It then inserts the table if it is new, locks
-    ''' it, and opens its rows. Each failed check shows a message, focuses the field concerned, and
-    ''' stops.
+    ''' open flag, period start, effective date unused in the group, name, and tax group. It then
+    ''' inserts the table if it is new, locks it, and opens its rows. Each failed check shows a
+    ''' message, focuses the field concerned, and stops.
     ''' </summary>
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
 
@@ -100,7 +100,10 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
                         End If
 
-                        If Trim(Me.TextBoxX22.Text) = "" Then
+                        If dt_etelaate.Rows.Count > 0 And Me.SaveToolStripButton.Enabled = True Then
+                            Pmsgbox.ShowMessage(1, "تاریخ اجرا مورد نظر قبلا ثبت شده است", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                            Me.TextBoxX27.Focus()
+                        ElseIf Trim(Me.TextBoxX22.Text) = "" Then
                             Pmsgbox.ShowMessage(1, "لطفا نام جدول را وارد نمائید", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Me.TextBoxX22.Focus()
 
