@@ -393,4 +393,36 @@ Partial Public Class PayrollTests
         Next
         Assert.Equal(0, Query("select code_p from p_etlate_persnel where code_p=@p0", code).Rows.Count)
     End Sub
+
+    ' "جدول مالیات", its first tab: a person whose national code begins with zero, typed digit by
+    ' digit, is saved under the tax office picked with F1.
+    <Fact>
+    Public Sub TaxPayerWithNationalCodeBeginningWithZeroIsSaved()
+        Dim office As String = "اداره " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim tax As String = "دارایی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As String = "00" & CStr(New Random().Next(10000000, 99999999))
+        Payroll(OrganisationWithBranch(office, tax, "دارایی"),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "جدولمالیاتToolStripMenuItem")),
+                Window(Of A_Frm_Etelaate_Maliat)(Sub(f)
+                                                     Field(Of ComboBox)(f, "ComboBox1").SelectedIndex = 1
+                                                     Field(Of Control)(f, "TextboxX_fensaroAll9").Text = "علی"
+                                                     Field(Of Control)(f, "TextboxX_fensaroAll10").Text = "رضایی"
+                                                     Dim box As Control = Field(Of Control)(f, "TextboxX_fensaroAll11")
+                                                     For Each c As Char In code
+                                                         box.Text &= c
+                                                     Next
+                                                     Invoke(f, "TextboxX_fensaroAll11_KeyDown", box, New KeyEventArgs(Keys.Enter))
+                                                     Field(Of Control)(f, "t1").Text = "1"
+                                                     Field(Of Control)(f, "t2").Text = "10101010101"
+                                                     Invoke(f, "TextboxX_fensaroAll25_KeyUp", Field(Of Control)(f, "TextboxX_fensaroAll25"), New KeyEventArgs(Keys.F1))
+                                                 End Sub),
+                Window(Of F1_Frm_Sazeman)(Sub(picker) Pick(picker, office)),
+                Window(Of A_Frm_Etelaate_Maliat)(Sub(f)
+                                                     Click(f, "SaveToolStripButton")
+                                                     f.Close()
+                                                 End Sub))
+        Dim rows As DataTable = Query("select nam from p_etelaate_maliat where TIN_codemeli=@p0 and code_dy=@p1", code, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.DoesNotContain("کد ملی نامعتبر می باشد", Shown)
+    End Sub
 End Class
