@@ -295,7 +295,7 @@ peyvast_sal:
             entegale_tagvim(cod)
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
         ' The reset comes after every use of the text boxes above, because those steps read the
