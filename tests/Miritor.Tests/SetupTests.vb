@@ -323,4 +323,35 @@ Partial Public Class PayrollTests
         Assert.Equal("pdf", stored.Rows(0)("format").ToString().Trim())
         Assert.Equal({"مدرک" & code}, listed.ToArray())
     End Sub
+
+    ' "معرفی شهرها": on the provinces tab, with the second province's row chosen, Enter in the
+    ' search box highlights the first row, and Enter in the grid opens the cities of that
+    ' highlighted province.
+    <Fact>
+    Public Sub EnterInProvinceSearchOpensTheHighlightedProvince()
+        Dim country As String = "کشور " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim first As String = Nothing, opened As String = Nothing
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیشهرهToolStripMenuItem")),
+                Window(Of A_Frm_Shahr)(Sub(f)
+                                           Field(Of Control)(f, "TextboxX_chekadAll3").Text = country
+                                           Field(Of Control)(f, "TextboxX_chekadAll2").Text = CStr(New Random().Next(100000, 999999))
+                                           Click(f, "SaveToolStripButton")
+                                           Dim countries As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+                                           ClickRow(countries, 1, country)
+                                           Invoke(f, "DataGridView2_CellDoubleClick", countries, New DataGridViewCellEventArgs(1, countries.CurrentRow.Index))
+                                           For Each province As String In {"استان الف", "استان ب"}
+                                               Field(Of Control)(f, "TextboxX_chekadAll5").Text = province
+                                               Click(f, "SaveToolStripButton")
+                                           Next
+                                           Dim provinces As DataGridView = Field(Of DataGridView)(f, "DataGridView3")
+                                           Application.RaiseIdle(EventArgs.Empty)
+                                           first = Trim(provinces.Rows(0).Cells(0).Value & "")
+                                           ClickRow(provinces, 0, Trim(provinces.Rows(1).Cells(0).Value & ""))
+                                           Press(f, "TextBoxX9", Keys.Enter)
+                                           Press(f, "DataGridView3", Keys.Enter)
+                                           opened = Field(Of Control)(f, "TextboxX_chekadAll11").Text
+                                           f.Close()
+                                       End Sub))
+        Assert.Equal(first, opened)
+    End Sub
 End Class
