@@ -479,7 +479,7 @@ Partial Public Class B_Frm_Estekhtam
 
     Private Sub c3_KeyDown(sender As Object, e As KeyEventArgs) Handles c3.KeyDown
         If e.KeyCode = Keys.Up Then
-            If c3.Checked = True Then
+            If c2.Checked = True Then
                 t9.Focus()
             Else
                 c2.Focus()
@@ -498,7 +498,7 @@ Partial Public Class B_Frm_Estekhtam
 
     Private Sub c4_KeyDown(sender As Object, e As KeyEventArgs) Handles c4.KeyDown
         If e.KeyCode = Keys.Up Then
-            If c4.Checked = True Then
+            If c3.Checked = True Then
                 t12.Focus()
             Else
                 c3.Focus()
@@ -518,7 +518,7 @@ Partial Public Class B_Frm_Estekhtam
  
     Private Sub c5_KeyDown(sender As Object, e As KeyEventArgs) Handles c5.KeyDown
         If e.KeyCode = Keys.Up Then
-            If c5.Checked = True Then
+            If c4.Checked = True Then
                 t15.Focus()
             Else
                 c4.Focus()
