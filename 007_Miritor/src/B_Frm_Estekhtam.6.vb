@@ -3,12 +3,12 @@ Partial Public Class B_Frm_Estekhtam
 
     ''' <summary>
     ''' c6 decides where the keyboard goes next. When it is checked, the Co2 group follows;
-    ''' otherwise Enter or Down skips straight to Save. Up goes back to t18 when c6 is checked and
+    ''' otherwise Enter or Down skips straight to Save. Up goes back to t18 when c5 is checked and
     ''' to c5 when it is not.
     ''' </summary>
     Private Sub c6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c6.KeyDown
         If e.KeyCode = Keys.Up Then
-            If c6.Checked = True Then
+            If c5.Checked = True Then
                 t18.Focus()
             Else
                 c5.Focus()
