@@ -29,8 +29,8 @@ Public Class B_Frm_Vahede_sazemani
             Exit Sub
         End If
         dt = objDbfunctions.FunQry(" SELECT nod_name FROM p_vahed_sazemani " & _
-                                   "where nod_name = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    ", ClsFunction.DataType.DataTable)
-        If dt.Rows.Count > 0 And edit_mode = False Then
+                                   "where nod_name = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'    " & If(edit_mode, " and id <> '" & Val(Me.TreeView1.SelectedNode.Name) & "' ", ""), ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "واحد فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
             TextBox2.Focus()
             Exit Sub
