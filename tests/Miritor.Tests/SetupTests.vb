@@ -354,4 +354,23 @@ Partial Public Class PayrollTests
                                        End Sub))
         Assert.Equal(first, opened)
     End Sub
+
+    ' "سازمانهای مرتبط": a branch whose account code is typed, not picked with F1, is saved with
+    ' that account's codes.
+    <Fact>
+    Public Sub BranchIsSavedWithTheCodesOfItsTypedAccount()
+        Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "سازمانهایمرتبطToolStripMenuItem1")),
+                Window(Of B_Frm_sazeman)(Sub(f)
+                                             Tab(f, "TabControl1", "TabItem2")
+                                             Click(f, "NewToolStripButton")
+                                             Field(Of Control)(f, "TextboxX_fensaroAll2").Text = branch
+                                             Field(Of Control)(f, "TextboxX3").Text = "701001"
+                                             Click(f, "SaveToolStripButton")
+                                             f.Close()
+                                         End Sub))
+        Dim rows As DataTable = Query("select code_g,code_k,code_m from p_shobe where name_shobe=@p0 and code_dy=@p1", branch, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal({7, 1, 1}, {0, 1, 2}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+    End Sub
 End Class
