@@ -316,7 +316,7 @@ Public Class C_Frm_Reshte_tahsili
 
         Else
 
-            If Val(TextBox1.Text) > max_code_reshte() Then
+            If max_code_reshte() > 0 And Val(TextBox1.Text) > max_code_reshte() Then
                 ShowMessage(1, "کد  " & max_code_reshte() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox1.Clear()
                 TextBox1.Focus()
