@@ -142,6 +142,10 @@ Public Class C_Frm_Ep_famil
         ' inserted under that typed code.
         If dt.Rows.Count < 1 Then
             If Trim(TextBox3.Text) = "" Then max_code_ = max_code()
+            If max_code_ = 0 Then
+                Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox4.Focus() : Exit Sub
+            End If
             sqlcmd.CommandText = "insert into p_ep_famil(code_p, code_famil, nam, famili, sh_sh, nesbat, tarikh_tavalod, code_meli, code_shogl, sabt)" _
                                 & "values(@code_p,@code_famil,@nam,@famili,@sh_sh,@nesbat,@tarikh_tavalod,@code_meli,@code_shogl,@sabt)"
             sqlcmd.Parameters.AddWithValue("@code_p", Trim(C_Frm_Etlate_persnel12.TextBox1.Text))
@@ -334,7 +338,7 @@ Public Class C_Frm_Ep_famil
         Else
             ' Only codes up to the next free one are accepted. For example, with a max of 4,
             ' typing 6 is refused with "code 5", while 5 starts a new entry.
-            If Val(TextBox3.Text) > max_code() Then
+            If max_code() > 0 And Val(TextBox3.Text) > max_code() Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox3.Clear()
                 TextBox3.Focus() : Exit Sub
