@@ -174,6 +174,10 @@ Public Class C_Frm_Ep_sabege_kar
         cmd.Connection = ClsFunction.setcon()
         If dt.Rows.Count < 1 Then
             If Trim(TextBox3.Text) = "" Then code_n = max_code()
+            If code_n = 0 Then
+                Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                TextBox4.Focus() : Exit Sub
+            End If
             cmd.CommandText = "insert into p_ep_sabege( code_p, code_sabege, mahale_kar, id_post, tarikh_shoro, tarikh_khateme, elate_khateme, tel1, tel2, adres, sabege_kar, sabege_bime, sabt  ,  code_a, code_sh, code_b, code_da, code_dy)values( @code_p, @code_sabege, @mahale_kar, @id_post, @tarikh_shoro, @tarikh_khateme, @elate_khateme, @tel1, @tel2, @adres, @sabege_kar, @sabege_bime, @sabt ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
             cmd.Parameters.AddWithValue("@code_p", Trim(C_Frm_Etlate_persnel12.TextBox1.Text))
             cmd.Parameters.AddWithValue("@code_sabege", code_n)
@@ -369,7 +373,7 @@ Public Class C_Frm_Ep_sabege_kar
         Else
             ' Only an existing code or the next free one is accepted. With codes 1 to 4 stored,
             ' max_code is 5: typing 5 starts a new entry, and typing 7 is rejected.
-            If Val(TextBox3.Text) > max_code() Then
+            If max_code() > 0 And Val(TextBox3.Text) > max_code() Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox3.Clear()
                 TextBox3.Focus()
