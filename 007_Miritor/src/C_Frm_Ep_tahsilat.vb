@@ -189,6 +189,10 @@ Public Class C_Frm_Ep_tahsilat
         cmd.Connection = ClsFunction.setcon()
         If dt.Rows.Count < 1 Then
             If Trim(TextBox3.Text) = "" Then COD = max_code()
+            If COD = 0 Then
+                ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا")
+                TextBox4.Focus() : Exit Sub
+            End If
             cmd.CommandText = "insert into p_ep_tahsilat(code_p,code_tahsil,code_madrak,balatarin,code_reshte,tarikh_akhz,code_keshvar,code_ostan,code_shahr,name_mahale_tahsil,tozihat,sabt    ,  code_a, code_sh, code_b, code_da, code_dy)values(@code_p,@code_tahsil,@code_madrak,@balatarin,@code_reshte,@tarikh_akhz,@code_keshvar,@code_ostan,@code_shahr,@name_mahale_tahsil,@tozihat,@sabt  ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
             cmd.Parameters.AddWithValue("@code_p", Trim(C_Frm_Etlate_persnel12.TextBox1.Text))
             cmd.Parameters.AddWithValue("@code_tahsil", COD)
@@ -397,7 +401,7 @@ Public Class C_Frm_Ep_tahsilat
             TextboxX_chekadAll1.Text = Trim(dt.Rows(0)(9).ToString)
             TextBox6.Text = Trim(dt.Rows(0)(10).ToString)
             TextBox8.Text = Trim(dt.Rows(0)(11).ToString)
-        ElseIf Val(TextBox3.Text) > max_code() Then
+        ElseIf max_code() > 0 And Val(TextBox3.Text) > max_code() Then
             ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا")
             TextBox3.Clear()
             TextBox3.Focus()
