@@ -222,8 +222,8 @@ Partial Public Class C_Frm_Etlate_persnel12
         TextBox1.Text = " "
         TextBox1.Text = reset_p
         reset_filter()
-        ComboBox1.SelectedItem = 0
-        ComboBox2.SelectedItem = 0
+        ComboBox1.SelectedIndex = 0
+        ComboBox2.SelectedIndex = 0
         TextBox1.Focus()
         TextBox1.SelectAll()
     End Sub
