@@ -49,10 +49,10 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
 
 
                 ' Only types not yet linked to this benefit in this unit come back, so repeated
-                ' loads add no duplicate rows.
+                ' loads add no duplicate rows. With no benefit name nothing is linked.
                 dt = objDbfunctions.FunQry("select code_estekhdam from p_estekhdam where code_estekhdam not in (select code_estekhdam from p_mazaya_estekhdam_hesab where name_mazaya=N'" & Trim(TextBoxX6.Text).Replace("'", "''") & "'     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  )  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
-                If dt.Rows.Count > 0 Then
+                If dt.Rows.Count > 0 AndAlso Trim(TextBoxX6.Text) <> "" Then
 
                     For Each item In dt.Rows
                         Dim Cmd_me As New SqlClient.SqlCommand
