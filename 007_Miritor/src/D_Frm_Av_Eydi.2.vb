@@ -60,9 +60,11 @@ Partial Public Class D_Frm_Av_Eydi
             Try
                 com.ExecuteNonQuery()
 
-                ' Only a SQL error returns False; the caller then stops before opening the dialog.
+                ' Only a SQL error returns False, after its message; the caller then stops before
+                ' opening the dialog.
                 Me.TextboxX_fensaroAll1.Text = code_makhfi
             Catch ex As SqlClient.SqlException
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 sabte_farii = False
                 Exit Function
             End Try
