@@ -316,7 +316,7 @@ Partial Public Class D_Frm_Av_Eydi
                 Try
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Next
 
