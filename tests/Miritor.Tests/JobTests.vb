@@ -425,4 +425,26 @@ Partial Public Class PayrollTests
         Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
         Assert.DoesNotContain("کد ملی نامعتبر می باشد", Shown)
     End Sub
+
+    ' "معرفی مزایا": a search of an earning's employment types (نوع استخدام) that finds none
+    ' leaves the list empty, and Enter in the empty list does nothing.
+    <Fact>
+    Public Sub EnterInAnEarningsEmptyEmploymentListDoesNothing()
+        Session()
+        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim rows As Integer = -1
+        Payroll(Earnings(name, "حکمی"),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمزایاوکسواتToolStripMenuItem1")),
+                Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f)
+                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, name)
+                                                       Tab(f, "TabControl2", "TabItem3")
+                                                       Field(Of Control)(f, "TextBoxX4").Text = "هیچ " & name
+                                                       Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView3")
+                                                       rows = grid.Rows.Count
+                                                       grid.Focus()
+                                                       Invoke(f, "DataGridView3_KeyDown", grid, New KeyEventArgs(Keys.Enter))
+                                                       f.Close()
+                                                   End Sub))
+        Assert.Equal(0, rows)
+    End Sub
 End Class
