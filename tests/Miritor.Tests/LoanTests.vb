@@ -86,4 +86,22 @@ Partial Public Class PayrollTests
         Assert.Equal(2000000D, amount(loan))
         Assert.Equal(paid.Pay - paid.Tax - 2000000D, amount("sum_daryafti"))
     End Sub
+
+    ' A new loan (معرفی وام) of the kind ورودی, picked in the kind box before it is saved.
+    <Fact>
+    Public Sub NewLoanIsSavedWithTheKindPicked()
+        Session()
+        Dim loan As String = "وام " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیوامToolStripMenuItem1")),
+                Window(Of D_Frm_Av_Marefi_Vam)(Sub(f)
+                                                  Field(Of Control)(f, "TextBox2").Text = loan
+                                                  Dim kind As ComboBox = Field(Of ComboBox)(f, "ComboBox6")
+                                                  If kind.Enabled Then kind.SelectedItem = "ورودی"
+                                                  Click(f, "SaveToolStripButton")
+                                                  f.Close()
+                                              End Sub))
+        Dim saved As DataTable = Query("select noe_vam from p_av_moarefi_vam where name_vam=@p0", loan)
+        Assert.True(saved.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("ورودی", Trim(saved.Rows(0)(0) & ""))
+    End Sub
 End Class
