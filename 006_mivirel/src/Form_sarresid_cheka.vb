@@ -21,9 +21,10 @@ Public Class Form_sarresid_cheka
             d = Val(dtab3.Rows(0)(0).ToString)
 
             ' Same date steps as setdrid, so both tabs look the same number of days ahead.
-            dat4 = Mid(DateAdd(DateInterval.Day, d, Now()), 1, 10)
-            dat5 = Mid(DateAdd(DateInterval.Day, d, Now()), 9, 2)
-            dat6 = Form_main.MiladiToShamsi(Year(dat4), Month(dat4), Val(dat5))
+            Dim due As Date = DateAdd(DateInterval.Day, d, Now())
+            dat4 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+            dat5 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
+            dat6 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
             If Val(dtab3.Rows(0)(0).ToString) > 0 Then
                 dtab4 = objDbfunctions.FunQry("SELECT sh_chek, date_chek,mablag  FROM   chek_kol_sh  where date_chek ='" & Replace(dat6, "'", "''") & "'   and (vazeyat=1 ) and salmali='" & Replace(codesalmali, "'", "''") & "' order by date_chek  ", DataType.DataTable)
                 Dim sum As Double = 0
@@ -51,12 +52,11 @@ Public Class Form_sarresid_cheka
             ' swallows it, and the grid stays cleared with old totals.
             d = Val(dtab1.Rows(0)(0).ToString)
 
-            ' The day of month is read from characters 9–10 of the date text, so this relies on
-            ' the system short date being year-first, as yyyy/MM/dd. Year and Month parse the same
-            ' text back.
-            dat1 = Mid(DateAdd(DateInterval.Day, d, Now()), 1, 10)
-            dat2 = Mid(DateAdd(DateInterval.Day, d, Now()), 9, 2)
-            dat3 = Form_main.MiladiToShamsi(Year(dat1), Month(dat1), Val(dat2))
+            ' Year, month and day all come from the same date value, whatever the culture.
+            Dim due As Date = DateAdd(DateInterval.Day, d, Now())
+            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
+            dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
             ' Zero or a negative day count shows nothing and leaves the totals as they were.
             If Val(dtab1.Rows(0)(0).ToString) > 0 Then
                 ' Customer cheques take vazeyat 1 or 2, but company cheques take only 1. print_m
