@@ -169,10 +169,8 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         Dim dt1 As New DataTable
         dt1 = objDbfunctions.FunQry("SELECT havale_amval FROM vorod where code ='" & Val(Fensaro.set_data.IdKarbar) & "' ", ClsFunction.DataType.DataTable)
         ' Expects a vorod row for the current user. If havale_amval is false, the form is
-        ' disposed.
-        If dt1.Rows(0).Item(0) = False Then
-            Me.Dispose()
-        End If
+        ' marked here and closed once it has been shown.
+        dastresi_havale_amval = (dt1.Rows(0).Item(0) <> False)
 
         shartsalmalideh = ""
         If Fensaro.set_narmafzar.NoeMali = 3 Then
@@ -183,6 +181,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
         End If
 
     End Sub
+    Private dastresi_havale_amval As Boolean = True
 
     Private Sub TextBox2_Enter(ByVal sender As System.Object, ByVal e As EventArgs) Handles TextBox2.Enter
         ' Same rule as TextBox6: the date is read-only while TextBox6 is positive. On a saved

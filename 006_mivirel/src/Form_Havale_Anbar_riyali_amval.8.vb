@@ -92,6 +92,10 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
     End Sub
 
     Private Sub Form_Havale_Anbar_riyali_amval_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not dastresi_havale_amval Then
+            Me.Close()
+            Return
+        End If
         If Trim(TextBox1.Text) = "" Or Trim(TextBox1.Text) = "-1" Then ne()
         Try
             Form_entakhab_anbar_a1.Close()
@@ -101,7 +105,7 @@ Partial Public Class Form_Havale_Anbar_riyali_amval
     End Sub
 
     Private Sub Form_Havale_Anbar_riyali_amval_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Trim(TextBox9.Text) = "" And Trim(TextBox1.Text) <> "" And DataGridView1.Rows.Count >= 1 Then
+        If dastresi_havale_amval And Trim(TextBox9.Text) = "" And Trim(TextBox1.Text) <> "" And DataGridView1.Rows.Count >= 1 Then
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             e.Cancel = True
         End If
