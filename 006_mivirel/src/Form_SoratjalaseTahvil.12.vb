@@ -302,16 +302,15 @@ Partial Public Class Form_SoratjalaseTahvil
         End Try
         Dim mydt As New DataTable
         ' The user must have a row in vorod; otherwise Rows(0) throws. If the gabz_amval flag is
-        ' false, the form is disposed and never shown.
+        ' false, the form is marked here and closed once it has been shown.
         mydt = CType(objDbfunctions.FunQry("SELECT gabz_amval FROM vorod where code ='" & Val(Fensaro.set_data.IdKarbar) & "' ", ClsFunction.DataType.DataTable), DataTable)
-        If mydt.Rows(0)(0) = False Then
-            Me.Dispose()
-        End If
+        dastresi_gabz_amval = (mydt.Rows(0)(0) <> False)
         shartsalmalideh = ""
         ' Only when NoeMali is 3 are rows limited to the fiscal years whose code_dy matches
         ' Classfrm.code_dy. Otherwise the filter is empty and all years match.
         If Fensaro.set_narmafzar.NoeMali = 3 Then shartsalmalideh = "  salmali in(select code from  sal_mali where  code_dy='" & Classfrm.code_dy & "') and  "
     End Sub
+    Private dastresi_gabz_amval As Boolean = True
 
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Try

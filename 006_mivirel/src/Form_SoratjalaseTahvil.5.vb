@@ -314,10 +314,10 @@ Partial Public Class Form_SoratjalaseTahvil
     ''' Blocks closing while a record with rows is still unsaved.
     ''' </summary>
     Private Sub Form_Gabz_Anbar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is allowed when TextBox10 has text, when there is no record number, or when the
-        ' grid has no rows. Otherwise a message naming the record number appears and the close is
-        ' cancelled.
-        If Trim(TextBox10.Text) <> "" Or Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
+        ' Closing is allowed when the user has no gabz_amval right (the form closes itself), when
+        ' TextBox10 has text, when there is no record number, or when the grid has no rows.
+        ' Otherwise a message naming the record number appears and the close is cancelled.
+        If Not dastresi_gabz_amval Or Trim(TextBox10.Text) <> "" Or Trim(TextBox1.Text) = "" Or DataGridView1.Rows.Count < 1 Then
 
         Else
             Pmsgbox.ShowMessage(1, "فرم شماره " & TextBox1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)

@@ -5,6 +5,10 @@ Partial Public Class Form_SoratjalaseTahvil
     Private k, rr As Integer
 
     Private Sub Form_Gabz_Anbar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not dastresi_gabz_amval Then
+            Me.Close()
+            Return
+        End If
 
         dtp = objDbfunctions.FunQry("SELECT *FROM   sabt_asnad ", ClsFunction.DataType.DataTable)
 
