@@ -184,16 +184,21 @@ Public Class Form_forosh_amval
     Private Sub Form_forosh_amval_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dt As DataTable = New DataTable
         dt = objDbfunctions.FunQry("SELECT forosh_amval FROM vorod where code ='" & Val(Fensaro.set_data.IdKarbar) & "' ", ClsFunction.DataType.DataTable)
-        If dt.Rows(0)(0) = False Then
-            Me.Dispose()
-        End If
+        ' When the user's forosh_amval flag is false, the form is marked here and closed once it
+        ' has been shown.
+        dastresi_forosh_amval = (dt.Rows(0)(0) <> False)
         shartsalmalideh = ""
         If Fensaro.set_narmafzar.NoeMali = 3 Then
             shartsalmalideh = "  salmali in(select code from  sal_mali where  code_dy='" & code_dy & "') and  "
         End If
     End Sub
+    Private dastresi_forosh_amval As Boolean = True
 
     Private Sub Form_forosh_amval_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        If Not dastresi_forosh_amval Then
+            Me.Close()
+            Return
+        End If
         reset()
     End Sub
 
