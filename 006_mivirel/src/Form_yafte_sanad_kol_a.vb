@@ -404,6 +404,9 @@ Public Class Form_yafte_sanad_kol_a
         report_res.RecordSelectionFormula = "{sanad.salmali}=" & codesalmali & "" & Me.s & Me.s1 & Me.s2 & Me.s3 & Me.s4 & Me.s5 & Me.s6 & Me.s7 & Me.s8 & Me.s9 & Me.s10
         Form_gozaresh.CrystalReportViewer1.ReportSource = report_res
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        report_res.Close()
+        report_res.Dispose()
     End Sub
     Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
         print()
