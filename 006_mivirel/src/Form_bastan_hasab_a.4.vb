@@ -304,6 +304,9 @@ Partial Public Class Form_bastan_hasab_a
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozaresh_hesab
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozaresh_hesab.Close()
+                gozaresh_hesab.Dispose()
             Else
                 Pmsgbox.ShowMessage(1, "فرم فوق ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
@@ -318,6 +321,9 @@ Partial Public Class Form_bastan_hasab_a
 
                 Form_gozaresh.CrystalReportViewer1.ReportSource = gozaresh_hesab
                 Form_gozaresh.ShowDialog()
+                Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+                gozaresh_hesab.Close()
+                gozaresh_hesab.Dispose()
             Else
                 Pmsgbox.ShowMessage(1, "فرم فوق ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
