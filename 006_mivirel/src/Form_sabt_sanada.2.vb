@@ -5,8 +5,8 @@ Partial Public Class Form_sabt_sanada
 
     ''' <summary>
     ''' Writes the purchase-invoice rows into the voucher selected in DataGridView2, then links the
-    ''' invoice to that voucher. Each insert runs on its own with no transaction. An exception part
-    ''' way leaves the rows already inserted and skips the invoice link at the end.
+    ''' invoice to that voucher. The inserts and the link run in one transaction. An exception part
+    ''' way rolls back the rows already inserted, and the invoice stays unlinked.
     ''' </summary>
     Private Sub sabt2()
         If DataGridView2.Rows.Count > 0 Then
@@ -54,6 +54,8 @@ Partial Public Class Form_sabt_sanada
             ' Needs a sanad1 row for this voucher and year, otherwise Rows(0) throws. The dates
             ' are compared as trimmed text, so both sides must use the same format.
             If Trim(ds.Tables("sanad1").Rows(0).Item(0)) = Trim(Form_factor_b_kharid_A.TextBox2.Text) Then
+                Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+                Try
                 If Form_factor_b_kharid_A.CheckBox1.Checked = False Then
                     ' Only the first row and first column of sabt_asnad is read, and a bit column
                     ' becomes "True" through ToString. Any other value takes the Else path. If the
@@ -63,6 +65,7 @@ Partial Public Class Form_sabt_sanada
                         If Val(Replace(Form_factor_b_kharid_A.TextBox11.Text, ",", "")) <> 0 Then
                             Dim com7_7 As New SqlCommand
                             com7_7.Connection = Form_voroda.con
+                            com7_7.Transaction = tr
                             com7_7.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             ' Rows are stamped with the year from Form_main.TextBox5, while the
                             ' reads above and the update below filter on codesalmali. Both must
@@ -98,6 +101,7 @@ Partial Public Class Form_sabt_sanada
                         If Trim(Form_factor_b_kharid_A.TextBox10.Text) <> "" Then
                             Dim com7_71 As New SqlCommand
                             com7_71.Connection = Form_voroda.con
+                            com7_71.Transaction = tr
                             com7_71.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             com7_71.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                             com7_71.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -114,6 +118,7 @@ Partial Public Class Form_sabt_sanada
                         End If
                         Dim com6 As New SqlCommand
                         com6.Connection = Form_voroda.con
+                        com6.Transaction = tr
                         com6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         com6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         com6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -136,6 +141,7 @@ Partial Public Class Form_sabt_sanada
                         ' at r+2, and against the invoice account in mablag_bas at r+4.
                         Dim com1 As New SqlCommand
                         com1.Connection = Form_voroda.con
+                        com1.Transaction = tr
                         com1.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         com1.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         com1.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -152,6 +158,7 @@ Partial Public Class Form_sabt_sanada
                         If Trim(Form_factor_b_kharid_A.TextBox10.Text) <> "" Then
                             Dim com7_7 As New SqlCommand
                             com7_7.Connection = Form_voroda.con
+                            com7_7.Transaction = tr
                             com7_7.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             com7_7.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                             com7_7.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -168,6 +175,7 @@ Partial Public Class Form_sabt_sanada
                         End If
                         Dim com6 As New SqlCommand
                         com6.Connection = Form_voroda.con
+                        com6.Transaction = tr
                         com6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         com6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         com6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -184,6 +192,7 @@ Partial Public Class Form_sabt_sanada
                         If Trim(Form_factor_b_kharid_A.TextBox10.Text) <> "" Then
                             Dim com7_8 As New SqlCommand
                             com7_8.Connection = Form_voroda.con
+                            com7_8.Transaction = tr
                             com7_8.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             com7_8.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                             com7_8.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -205,6 +214,7 @@ Partial Public Class Form_sabt_sanada
                     If Val(Replace(Form_factor_b_kharid_A.TextBox11.Text, ",", "")) <> 0 Then
                         Dim com7_5 As New SqlCommand
                         com7_5.Connection = Form_voroda.con
+                        com7_5.Transaction = tr
                         com7_5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         com7_5.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         com7_5.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -222,6 +232,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_factor_b_kharid_A.TextBox10.Text) <> "" Then
                         Dim com7_6 As New SqlCommand
                         com7_6.Connection = Form_voroda.con
+                        com7_6.Transaction = tr
                         com7_6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         com7_6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                         com7_6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -240,6 +251,7 @@ Partial Public Class Form_sabt_sanada
                     ' dates match.
                     Dim com6 As New SqlCommand
                     com6.Connection = Form_voroda.con
+                    com6.Transaction = tr
                     com6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     com6.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     com6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -259,6 +271,7 @@ Partial Public Class Form_sabt_sanada
                 ' voucher.
                 Dim com5 As New SqlCommand
                 com5.Connection = Form_voroda.con
+                com5.Transaction = tr
                 com5.CommandText = " update factor_b_kharid1 set sh_sanad=@sh_sanad where code_f_b=@code_f_b and salmali=@salmali"
                 com5.CommandType = CommandType.Text
 
@@ -267,6 +280,12 @@ Partial Public Class Form_sabt_sanada
                 com5.Parameters.AddWithValue("@code_f_b", Form_factor_b_kharid_A.TextBox1.Text)
                 com5.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                 com5.ExecuteNonQuery()
+                tr.Commit()
+                Catch ex As Exception
+                    tr.Rollback()
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End Try
                 Form_factor_b_kharid_A.TextBox9.Text = Val(Me.DataGridView2.CurrentRow.Cells(0).Value.ToString)
 
             Else
