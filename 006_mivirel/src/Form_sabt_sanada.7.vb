@@ -56,12 +56,15 @@ Partial Public Class Form_sabt_sanada
             ' The dates are compared as trimmed text, so both sides must use the same format
             ' character for character.
             If Trim(ds2.Tables("sanad1").Rows(0).Item(0).ToString) = Trim(Form_pardakhta.TextBox2.Text) Then
+                Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+                Try
                 ' Column 3 of the first sabt_asnad row picks the layout. A stored boolean prints
                 ' as "True", so this branch posts one combined line per payment type, and the
                 ' other branch posts one line per cheque row.
                 If Trim(ds2.Tables("sabt_asnad").Rows(0).Item(3).ToString) = "True" Then
                     Dim cmd2 As New SqlClient.SqlCommand
                     cmd2.Connection = Form_voroda.con
+                    cmd2.Transaction = tr
                     cmd2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                     cmd2.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                     cmd2.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -88,6 +91,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_pardakhta.TextBox12.Text) <> "" Then
                         Dim cmd6 As New SqlClient.SqlCommand
                         cmd6.Connection = Form_voroda.con
+                        cmd6.Transaction = tr
                         cmd6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmd6.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                         cmd6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -107,6 +111,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_pardakhta.TextBox17.Text) <> "" Then
                         Dim cmd4 As New SqlClient.SqlCommand
                         cmd4.Connection = Form_voroda.con
+                        cmd4.Transaction = tr
                         cmd4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmd4.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                         cmd4.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -128,6 +133,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_pardakhta.TextBox5.Text) <> "" Then
                         Dim cmd4 As New SqlClient.SqlCommand
                         cmd4.Connection = Form_voroda.con
+                        cmd4.Transaction = tr
                         cmd4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmd4.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                         cmd4.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -149,6 +155,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_pardakhta.TextBox12.Text) <> "" Then
                         Dim cmd6 As New SqlClient.SqlCommand
                         cmd6.Connection = Form_voroda.con
+                        cmd6.Transaction = tr
                         cmd6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmd6.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                         cmd6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -174,6 +181,7 @@ Partial Public Class Form_sabt_sanada
                         ' skipped, but they still advance the counter.
                         If Val(ds2.Tables("pardakht2").Rows(ij).Item(0).ToString) > 0 Then
                             cmd3.Connection = Form_voroda.con
+                            cmd3.Transaction = tr
                             cmd3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             cmd3.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                             cmd3.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -195,6 +203,7 @@ Partial Public Class Form_sabt_sanada
                         Dim cmd7 As New SqlClient.SqlCommand
                         If Val(ds2.Tables("pardakht3").Rows(i).Item(0).ToString) > 0 Then
                             cmd7.Connection = Form_voroda.con
+                            cmd7.Transaction = tr
                             cmd7.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             cmd7.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                             cmd7.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -217,6 +226,7 @@ Partial Public Class Form_sabt_sanada
                     If Trim(Form_pardakhta.TextBox12.Text) <> "" Then
                         Dim cmd6 As New SqlClient.SqlCommand
                         cmd6.Connection = Form_voroda.con
+                        cmd6.Transaction = tr
                         cmd6.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                         cmd6.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                         cmd6.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -239,6 +249,7 @@ Partial Public Class Form_sabt_sanada
                         Dim cmd5 As New SqlClient.SqlCommand
                         If Val(ds2.Tables("pardakht2").Rows(ik).Item(0).ToString) > 0 Then
                             cmd5.Connection = Form_voroda.con
+                            cmd5.Transaction = tr
                             cmd5.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             cmd5.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                             cmd5.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -264,6 +275,7 @@ Partial Public Class Form_sabt_sanada
                         Dim cm7 As New SqlClient.SqlCommand
                         If Val(ds2.Tables("pardakht3").Rows(i2).Item(0).ToString) > 0 Then
                             cm7.Connection = Form_voroda.con
+                            cm7.Transaction = tr
                             cm7.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf)"
                             cm7.Parameters.AddWithValue("@salmali", (Form_main.TextBox5.Text))
                             cm7.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -290,12 +302,19 @@ Partial Public Class Form_sabt_sanada
                 ' on the payment header in pardakht1.
                 Dim cmd As New SqlClient.SqlCommand
                 cmd.Connection = Form_voroda.con
+                cmd.Transaction = tr
                 cmd.CommandText = " update pardakht1 set sanad=@sanad where code_p=@code_p and salmali=@salmali"
                 cmd.CommandType = CommandType.Text
                 cmd.Parameters.AddWithValue("@sanad", (DataGridView2.CurrentRow.Cells(0).Value.ToString))
                 cmd.Parameters.AddWithValue("@code_p", Trim(Form_pardakhta.TextBox1.Text))
                 cmd.Parameters.AddWithValue("@salmali", codesalmali)
                 cmd.ExecuteNonQuery()
+                tr.Commit()
+                Catch ex As Exception
+                    tr.Rollback()
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End Try
                 ' Shows the linked voucher code on the payment form.
                 Form_pardakhta.TextBox10.Text = Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
 
