@@ -58,6 +58,8 @@ Partial Public Class Form_sabt_sanada
 
             count1 = 0  
             count2 = 0
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
 
 
             For count1 = 0 To Form_chek_moshtary_a.DataGridView1.Rows.Count - 1
@@ -66,6 +68,7 @@ Partial Public Class Form_sabt_sanada
                     Dim sb As SqlCommand
                     sb = New SqlCommand
                     sb.Connection = Form_voroda.con
+                    sb.Transaction = tr
                     sb.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     sb.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     sb.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -96,6 +99,7 @@ Partial Public Class Form_sabt_sanada
 
                     sb = New SqlCommand
                     sb.Connection = Form_voroda.con
+                    sb.Transaction = tr
                     sb.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     sb.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     sb.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -127,6 +131,7 @@ Partial Public Class Form_sabt_sanada
 
                     sr2 = New SqlCommand
                     sr2.Connection = Form_voroda.con
+                    sr2.Transaction = tr
                     sr2.CommandText = "insert into chek_bargashty (salmali,r,mablag,sh_chek,date_chek," _
                     & "date_daryaft,sh_jari,name_bang,code_pay,name_pay,daryaft,sanad_daryaft,sanad_bargasht,code_chek)" _
                     & "values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@daryaft,@sanad_daryaft,@sanad_bargasht,@code_chek)"
@@ -161,6 +166,7 @@ Partial Public Class Form_sabt_sanada
                     Dim sm As SqlCommand
                     sm = New SqlCommand
                     sm.Connection = Form_voroda.con
+                    sm.Transaction = tr
                     ' Deletes by the numeric cheque code within the financial year. Every
                     ' chek_nazde_sandog row with that code in the year is removed.
                     sm.CommandText = " delete from chek_nazde_sandog where code_chek='" & Val(Form_chek_moshtary_a.DataGridView1.Rows(n).Cells(12).Value.ToString) & "' and salmali=@salmali"
@@ -169,6 +175,12 @@ Partial Public Class Form_sabt_sanada
                     sm.ExecuteNonQuery()
                 End If
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
 
             datas = Nothing
             Form_chek_moshtary_a.TextBox13.Clear()
