@@ -48,9 +48,13 @@ Partial Public Class Form_sabt_sanada
         Else
             id = 1
         End If
+        Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+        Try
+        d.SelectCommand.Transaction = tr
         Dim sql5 As SqlCommand
         sql5 = New SqlCommand
         sql5.Connection = Form_voroda.con
+        sql5.Transaction = tr
 
         ' The header row must exist first, because every line below refers to it through code_s =
         ' id.
@@ -85,6 +89,7 @@ Partial Public Class Form_sabt_sanada
                 Dim sql4 As SqlCommand
                 sql4 = New SqlCommand
                 sql4.Connection = Form_voroda.con
+                sql4.Transaction = tr
 
                 sql4.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
 
@@ -116,6 +121,7 @@ Partial Public Class Form_sabt_sanada
                 Dim sql12 As SqlCommand
                 sql12 = New SqlCommand
                 sql12.Connection = Form_voroda.con
+                sql12.Transaction = tr
 
                 sql12.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
 
@@ -126,7 +132,7 @@ Partial Public Class Form_sabt_sanada
                 ' and the credits take r 4 to 6. Unchecked rows leave gaps in both ranges.
                 sql12.Parameters.AddWithValue("@r", i + j + 1)
                 ' This needs a pish_farz row with r = 2 for the year. Without one, Rows(0) throws
-                ' after the voucher header and the debit lines have already been written.
+                ' and the voucher header and the debit lines already written are rolled back.
                 sql12.Parameters.AddWithValue("@code_hasab", "104" & Trim(ds.Tables("pish_farz1").Rows(0).Item(0).ToString))
                 sql12.Parameters.AddWithValue("@code", 104)
                 sql12.Parameters.AddWithValue("@code2", Trim(ds.Tables("pish_farz1").Rows(0).Item(0).ToString))
@@ -150,6 +156,7 @@ Partial Public Class Form_sabt_sanada
                 Dim sql53 As SqlCommand
                 sql53 = New SqlCommand
                 sql53.Connection = Form_voroda.con
+                sql53.Transaction = tr
 
                 sql53.CommandText = "insert into chek_bargashty (salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,daryaft,sanad_daryaft,sanad_bargasht,code_chek)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@daryaft,@sanad_daryaft,@sanad_bargasht,@code_chek)"
 
@@ -186,6 +193,7 @@ Partial Public Class Form_sabt_sanada
                 Dim sql123 As SqlCommand
                 sql123 = New SqlCommand
                 sql123.Connection = Form_voroda.con
+                sql123.Transaction = tr
 
                 sql123.CommandText = " delete from chek_nazde_sandog where code_chek=@code_chek and salmali=@salmali"
                 ' The value is sent as the text of its numeric value, so "0012" is matched as
@@ -200,6 +208,12 @@ Partial Public Class Form_sabt_sanada
 
 
         Next k
+        tr.Commit()
+        Catch ex As Exception
+            tr.Rollback()
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
         ds = Nothing
 
 
