@@ -41,6 +41,8 @@ Partial Public Class Form_sabt_sanada
 
             Dim b As Integer = 0
             Dim c As Integer = 0
+            Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             'SANAD
             For b = 0 To Form_chek_moshtary_a.DataGridView2.Rows.Count - 1
                 ' Only rows whose cell 7 holds the string "true" are posted. Every loop below uses
@@ -48,6 +50,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView2.Rows(b).Cells(7).Value = "true" Then
                     Dim cmd As New SqlClient.SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmd.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString()))
@@ -77,6 +80,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView2.Rows(c).Cells(7).Value = "true" Then
                     Dim cmd As New SqlClient.SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     cmd.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString()))
@@ -106,6 +110,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView2.Rows(c).Cells(7).Value = "true" Then
                     Dim cmd As New SqlClient.SqlCommand
                     cmd.Connection = Form_voroda.con
+                    cmd.Transaction = tr
                     cmd.CommandText = "insert into chek_bargashty (salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,code_bank,name_bank,daryaft,sanad_daryaft,sanad_darjaryan,sanad_bargasht,code_chek,code_k_b,code_m_b)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@code_bank,@name_bank,@daryaft,@sanad_daryaft,@sanad_darjaryan,@sanad_bargasht,@code_chek,@code_k_b,@code_m_b)"
 
                     cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
@@ -136,10 +141,11 @@ Partial Public Class Form_sabt_sanada
                     cmd.Parameters.AddWithValue("@code_m_b", Val(Mid(Trim(Form_chek_moshtary_a.DataGridView2.Rows(c).Cells(10).Value.ToString), 4)))
 
                     cmd.ExecuteNonQuery()
-                    ' The insert into chek_bargashty runs before this delete. A failure between
-                    ' the two leaves the cheque in both registers rather than in neither.
+                    ' The insert into chek_bargashty runs before this delete, in the same
+                    ' transaction, so a failure between the two leaves the cheque where it was.
                     Dim cmd1 As New SqlClient.SqlCommand
                     cmd1.Connection = Form_voroda.con
+                    cmd1.Transaction = tr
                     cmd1.CommandText = " delete from chek_nazde_bank where code_chek=@code_chek and salmali=@salmali"
                     cmd1.Parameters.AddWithValue("@code_chek", Val(Form_chek_moshtary_a.DataGridView2.Rows(c).Cells(15).Value.ToString).ToString)
                     cmd1.Parameters.AddWithValue("@salmali", codesalmali)
@@ -147,6 +153,12 @@ Partial Public Class Form_sabt_sanada
                     cmd1.ExecuteNonQuery()
                 End If
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             dt = Nothing
             Form_chek_moshtary_a.TextBox13.Clear()
             Form_chek_moshtary_a.TextBox13.Text = 1
