@@ -3,8 +3,8 @@ Partial Public Class Form_sabt_sanada
     ''' <summary>
     ''' For each cheque marked in Form_chek_moshtary_a.DataGridView4, this writes a debit line and a
     ''' credit line to the voucher selected in DataGridView2. It then logs the cheque in
-    ''' chek_bargashty and deletes it from chek_vagozarshode_moshtary. Each ExecuteNonQuery commits
-    ''' on its own, so an exception partway through leaves the rows already written in place.
+    ''' chek_bargashty and deletes it from chek_vagozarshode_moshtary. All of them run in one
+    ''' transaction, so an exception partway through rolls back the rows already written.
     ''' </summary>
     Private Sub sabt_chek_moshtary_bargasht_vagozarshode()
         Try
@@ -39,6 +39,8 @@ Partial Public Class Form_sabt_sanada
 
             Dim i As Integer = 0
             Dim j As Integer = 0
+            Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
 
             For i = 0 To Form_chek_moshtary_a.DataGridView4.Rows.Count - 1
                 ' Only rows whose column 7 reads "true" are processed. The same test is repeated
@@ -46,6 +48,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView4.Rows(i).Cells(7).Value = "true" Then
                     command = New SqlClient.SqlCommand
                     command.Connection = Form_voroda.con
+                    command.Transaction = tr
                     command.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     command.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     command.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -73,6 +76,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView4.Rows(j).Cells(7).Value = "true" Then
                     command3 = New SqlClient.SqlCommand
                     command3.Connection = Form_voroda.con
+                    command3.Transaction = tr
                     command3.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     command3.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     command3.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -102,6 +106,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_moshtary_a.DataGridView4.Rows(j).Cells(7).Value = "true" Then
                     command4 = New SqlClient.SqlCommand
                     command4.Connection = Form_voroda.con
+                    command4.Transaction = tr
                     command4.CommandText = "insert into chek_bargashty (salmali,r,mablag,sh_chek,date_chek,date_daryaft,sh_jari,name_bang,code_pay,name_pay,code_daryaft,name_daryaft,daryaft,sanad_daryaft,pardakht,sanad_pardakht,sanad_bargasht,code_chek)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_daryaft,@sh_jari,@name_bang,@code_pay,@name_pay,@code_daryaft,@name_daryaft,@daryaft,@sanad_daryaft,@pardakht,@sanad_pardakht,@sanad_bargasht,@code_chek)"
                     command4.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ' Log numbering continues from the highest r in chek_bargashty for the year.
@@ -128,6 +133,7 @@ Partial Public Class Form_sabt_sanada
 
                     command5 = New SqlClient.SqlCommand
                     command5.Connection = Form_voroda.con
+                    command5.Transaction = tr
                     command5.CommandText = " delete from chek_vagozarshode_moshtary where code_chek=@code_chek and salmali=@salmali"
                     ' The cheque code is passed through Val, so the delete matches on its numeric
                     ' form.
@@ -138,6 +144,12 @@ Partial Public Class Form_sabt_sanada
 
                 End If
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             ds = Nothing
 
             Form_chek_moshtary_a.TextBox13.Clear()
