@@ -9,8 +9,8 @@ Partial Public Class Form_sabt_sanada
     ''' <summary>
     ''' Posts every ticked cheque of Form_chek_sherkat_a into the voucher selected in DataGridView2.
     ''' Each cheque gets a debit line, then a credit line, then a collected record, and is then
-    ''' removed from the uncollected list. Each command runs on its own, so an exception partway
-    ''' through leaves the earlier rows in place.
+    ''' removed from the uncollected list. All commands run in one transaction, so an exception
+    ''' partway through rolls back the earlier rows.
     ''' </summary>
     Private Sub sabt_chek_shercat_vodol()
 
@@ -47,6 +47,8 @@ Partial Public Class Form_sabt_sanada
             da1.Fill(ds1, "pish_farz1")
             Dim j As Integer
             j = 0
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             'اگر تنظیمات بصورت سیستمی بود
             For i = 0 To Form_chek_sherkat_a.DataGridView1.Rows.Count - 1
                 ' The same column 7 test is used in all three loops, so every ticked cheque gets
@@ -55,6 +57,7 @@ Partial Public Class Form_sabt_sanada
                     '///17b درج اطلاعات در جدول سند2
                     Dim com As New SqlCommand
                     com.Connection = Form_voroda.con
+                    com.Transaction = tr
                     com.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     com.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     com.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -85,6 +88,7 @@ Partial Public Class Form_sabt_sanada
                     '///17b درج اطلاعات در جدول سند2
                     Dim com33 As New SqlCommand
                     com33.Connection = Form_voroda.con
+                    com33.Transaction = tr
                     com33.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     com33.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     com33.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -115,6 +119,7 @@ Partial Public Class Form_sabt_sanada
                     '///درج اطلاعات در جدول چک وصولی مشتریان
                     Dim com2 As New SqlCommand
                     com2.Connection = Form_voroda.con
+                    com2.Transaction = tr
                     com2.CommandText = "insert into chek_vosolshode_shercat (salmali,r,mablag,sh_chek,date_chek,date_pay,code_bank,name_bank,code_daryaft,name_daryaft,pay,sanad_pay,sanad_vosol,code_chek,code_k_b,code_m_b)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_pay,@code_bank,@name_bank,@code_daryaft,@name_daryaft,@pay,@sanad_pay,@sanad_vosol,@code_chek,@code_k_b,@code_m_b)"
                     com2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ' These numbers follow the max(r) read from chek_vosolshode_shercat before any
@@ -140,6 +145,7 @@ Partial Public Class Form_sabt_sanada
                     '' حذف ردیف وصول شده ا جدول چک وصولی شرکت
                     Dim com5 As New SqlCommand
                     com5.Connection = Form_voroda.con
+                    com5.Transaction = tr
 
                     ' The cheque is removed right after its collected record is written, one
                     ' cheque at a time.
@@ -152,6 +158,12 @@ Partial Public Class Form_sabt_sanada
 
                 End If
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
 
             ds1 = Nothing
             Form_chek_sherkat_a.TextBox13.Clear()
