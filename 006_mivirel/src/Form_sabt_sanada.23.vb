@@ -56,8 +56,12 @@ Partial Public Class Form_sabt_sanada
                 code_s = 1
             End If
 
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
+            adp.SelectCommand.Transaction = tr
             Dim comand1 As New SqlClient.SqlCommand
             comand1.Connection = Form_voroda.con
+            comand1.Transaction = tr
             comand1.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati)"
             ' The date check and the numbering read vouchers by codesalmali, but the insert writes
             ' Form_main.TextBox5.Text. Both must hold the same fiscal-year value, or the new
@@ -91,6 +95,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_sherkat_a.DataGridView1.Rows(i).Cells(7).Value = "true" Then
                     Dim comand2 As New SqlClient.SqlCommand
                     comand2.Connection = Form_voroda.con
+                    comand2.Transaction = tr
                     comand2.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     comand2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     comand2.Parameters.AddWithValue("@code_s", code_s)
@@ -117,6 +122,7 @@ Partial Public Class Form_sabt_sanada
                 If Form_chek_sherkat_a.DataGridView1.Rows(i2).Cells(7).Value = "true" Then
                     Dim comand21 As New SqlClient.SqlCommand
                     comand21.Connection = Form_voroda.con
+                    comand21.Transaction = tr
                     comand21.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,code,code2,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code_chek)values(@salmali,@code_s,@r,@code_hasab,@code,@code2,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code_chek)"
                     comand21.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     comand21.Parameters.AddWithValue("@code_s", code_s)
@@ -142,6 +148,7 @@ Partial Public Class Form_sabt_sanada
 
                     Dim comand312 As New SqlClient.SqlCommand
                     comand312.Connection = Form_voroda.con
+                    comand312.Transaction = tr
                     comand312.CommandText = "insert into chek_bargashty_shercat (salmali,r,mablag,sh_chek,date_chek,date_pay,code_bank,name_bank,code_daryaft,name_daryaft,pay,sanad_pay,sanad_bargasht,code_chek,code_k_b,code_m_b)values(@salmali,@r,@mablag,@sh_chek,@date_chek,@date_pay,@code_bank,@name_bank,@code_daryaft,@name_daryaft,@pay,@sanad_pay,@sanad_bargasht,@code_chek,@code_k_b,@code_m_b)"
                     comand312.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                     ' Numbering follows the grid row index, not a count of checked rows, so
@@ -173,6 +180,7 @@ Partial Public Class Form_sabt_sanada
                     ' record has been written.
                     Dim comand31 As New SqlClient.SqlCommand
                     comand31.Connection = Form_voroda.con
+                    comand31.Transaction = tr
                     comand31.CommandText = " delete from chek_vosolnashode_shercat where code_chek=@code_chek and salmali=@salmali"
                     comand31.Parameters.AddWithValue("@code_chek", CStr(Val(Form_chek_sherkat_a.DataGridView1.Rows(i2).Cells(12).Value.ToString)))
                     comand31.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
@@ -182,6 +190,12 @@ Partial Public Class Form_sabt_sanada
                 End If
 
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             ds = Nothing
 
 
@@ -203,8 +217,11 @@ Partial Public Class Form_sabt_sanada
             ' grid rows, the lines get r 8, 9 and 10. A voucher with no lines yields 0, so
             ' numbering starts at 1.
             Dim code_s1 As Integer = Val(objDbfunctions.FunQry("SELECT max(r) FROM  sanad2  where code_s=" & Val(DataGridView2.CurrentRow.Cells(0).Value.ToString) & " and  salmali='" & codesalmali & "'", ClsFunction.DataType.Int16).ToString)
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             Dim comand451 As New SqlClient.SqlCommand
             comand451.Connection = Form_voroda.con
+            comand451.Transaction = tr
             ' Marks the existing voucher with noe 0 and the year from TextBox1, the same values a
             ' newly created opening voucher receives.
             comand451.CommandText = "update  sanad1 set noe=@noe,sal=@sal where  salmali=@salmali and code_s=@code_s "
@@ -217,6 +234,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim comand342 As New SqlClient.SqlCommand
                 comand342.Connection = Form_voroda.con
+                comand342.Transaction = tr
                 comand342.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                 comand342.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 comand342.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
@@ -233,6 +251,12 @@ Partial Public Class Form_sabt_sanada
                 comand342.Parameters.AddWithValue("@code2", Val(Trim(Mid(Form_sanad_aftatahe_a.DataGridView1.Rows(i).Cells(0).Value.ToString, 4))))
                 comand342.ExecuteNonQuery()
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             Form_sanad_aftatahe_a.TextBox10.Text = Val(DataGridView2.CurrentRow.Cells(0).Value.ToString)
             Try
 
@@ -280,8 +304,11 @@ Partial Public Class Form_sabt_sanada
                 code_s = 1
             End If
 
+            Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
+            Try
             Dim comand2 As New SqlClient.SqlCommand
             comand2.Connection = Form_voroda.con
+            comand2.Transaction = tr
             comand2.CommandText = "insert into sanad1(salmali,code_s,date,sharh,taraz,sabt,sabt_gati,noe,sal)values(@salmali,@code_s,@date,@sharh,@taraz,@sabt,@sabt_gati,@noe,@sal)"
             comand2.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
             comand2.Parameters.AddWithValue("@code_s", code_s)
@@ -302,6 +329,7 @@ Partial Public Class Form_sabt_sanada
 
                 Dim comand21 As New SqlClient.SqlCommand
                 comand21.Connection = Form_voroda.con
+                comand21.Transaction = tr
                 comand21.CommandText = "insert into sanad2(salmali,code_s,r,code_hasab,sharh_artical,mablag_bad,mablag_bas,sh_atf,noe_atf,code,code2)values(@salmali,@code_s,@r,@code_hasab,@sharh_artical,@mablag_bad,@mablag_bas,@sh_atf,@noe_atf,@code,@code2)"
                 comand21.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
                 comand21.Parameters.AddWithValue("@code_s", code_s)
@@ -316,6 +344,12 @@ Partial Public Class Form_sabt_sanada
                 comand21.Parameters.AddWithValue("@code2", Val(Trim(Mid(Form_sanad_aftatahe_a.DataGridView1.Rows(i).Cells(0).Value.ToString, 4))))
                 comand21.ExecuteNonQuery()
             Next
+            tr.Commit()
+            Catch ex As Exception
+                tr.Rollback()
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
+            End Try
             Form_sanad_aftatahe_a.TextBox10.Text = code_s
             Try
 
