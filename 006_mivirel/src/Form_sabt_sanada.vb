@@ -241,7 +241,8 @@ Partial Public Class Form_sabt_sanada
     ''' Opens a new voucher dated today (Form_main.data1), as ne_sabt_chek_moshtary1 does, for a
     ''' cheque posting that gets a voucher of its own (F2). The date may not precede the year's last
     ''' voucher. The new voucher becomes the current row of DataGridView2, so the posting routine of
-    ''' the chosen-voucher case then writes its lines onto it, numbered from 1.
+    ''' the chosen-voucher case then writes its lines onto it, numbered from 1. When that posting
+    ''' fails, its own transaction rolls its lines back and sabt_sanad_jadid deletes the header.
     ''' </summary>
     Private Function sanad_jadid() As Boolean
         Dim tarikh As String = RTrim(Form_main.data1)
@@ -275,20 +276,33 @@ Partial Public Class Form_sabt_sanada
         Return False
     End Function
 
-    ' F2 on the cheque windows: the same postings as for a chosen voucher, onto a new one.
+    ' F2 on the cheque windows: the same postings as for a chosen voucher, onto a new one. A posting
+    ' that fails leaves no empty voucher: the new header, left with no line, is deleted again and
+    ' taken off the grid.
+    Private Sub sabt_sanad_jadid(ByVal sabt_chek As Action)
+        If Not sanad_jadid() Then Exit Sub
+        Dim row As DataRowView = CType(DataGridView2.CurrentRow.DataBoundItem, DataRowView)
+        Dim code_s As Integer = Val(Convert.ToString(DataGridView2.CurrentRow.Cells(0).Value))
+        sabt_chek()
+        Dim cmd As New SqlClient.SqlCommand("delete from sanad1 where salmali=@salmali and code_s=@code_s and not exists (select * from sanad2 where salmali=@salmali and code_s=@code_s)", Form_voroda.con)
+        cmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
+        cmd.Parameters.AddWithValue("@code_s", code_s)
+        If cmd.ExecuteNonQuery() > 0 Then row.Delete()
+    End Sub
+
     Private Sub ne_sabt_chek_moshtary_vosol_nazdbank()
-        If sanad_jadid() Then sabt_chek_moshtary_vosol_nazdbank()
+        sabt_sanad_jadid(AddressOf sabt_chek_moshtary_vosol_nazdbank)
     End Sub
 
     Private Sub ne_sabt_chek_moshtary_bargasht_nazdebank()
-        If sanad_jadid() Then sabt_chek_moshtary_bargasht_nazdebank()
+        sabt_sanad_jadid(AddressOf sabt_chek_moshtary_bargasht_nazdebank)
     End Sub
 
     Private Sub ne_sabt_chek_moshtary_bargasht_vagozarshode()
-        If sanad_jadid() Then sabt_chek_moshtary_bargasht_vagozarshode()
+        sabt_sanad_jadid(AddressOf sabt_chek_moshtary_bargasht_vagozarshode)
     End Sub
 
     Private Sub ne_sabt_chek_shercat_vodol()
-        If sanad_jadid() Then sabt_chek_shercat_vodol()
+        sabt_sanad_jadid(AddressOf sabt_chek_shercat_vodol)
     End Sub
 End Class
