@@ -43,6 +43,11 @@ Partial Public Class B_Frm_Estekhtam
             ' code that is not found is inserted as typed.
             If Trim(TextBox1.Text) = "" Then
                 new_code = max_code_estekhdam()
+                If new_code = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextBox2.Focus()
+                    Exit Sub
+                End If
             End If
             cm.CommandText = "insert into p_estekhdam(code_estekhdam,noe_estekhdam,sabt,flag,shomare_parvande,code_gorohe_maliati,code_taminejtemai,shomare_bimetaminejtemai,code_bimedarmani,shomare_bimedarmani,code_bimebazneshastagi, shomare_bimebazneshastagi,code_bimedana,shomare_bimedana,code_bimealborz,shomare_bimealborz,chek_taminejtemai,chek_bimedarmani,chek_bimebazneshastagi,chek_darayi,chek_takmili,chek_omr,mafiattakmili,mafiatomr,mabnaye_mohasebe ,  code_a, code_sh, code_b, code_da, code_dy,NoeEstekhdamAsli,SabtSanad,NoeEstekhdamPakna)values(@code_estekhdam,@noe_estekhdam,@sabt,@flag,@shomare_parvande,@code_gorohe_maliati,@code_taminejtemai,@shomare_bimetaminejtemai,@code_bimedarmani,@shomare_bimedarmani,@code_bimebazneshastagi, @shomare_bimebazneshastagi,@code_bimedana,@shomare_bimedana,@code_bimealborz,@shomare_bimealborz,@chek_taminejtemai,@chek_bimedarmani,@chek_bimebazneshastagi,@chek_darayi,@chek_takmili,@chek_omr,@mafiattakmili,@mafiatomr,@mabnaye_mohasebe ,  @code_a, @code_sh, @code_b, @code_da, @code_dy,@NoeEstekhdamAsli,@SabtSanad,@NoeEstekhdamPakna)"
             ' @code_estekhdam is added only for inserts. The update finds its row by the code
