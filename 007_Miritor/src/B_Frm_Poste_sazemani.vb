@@ -141,6 +141,11 @@ Public Class B_Frm_Poste_sazemani
             ' A blank TextBox1 means a new code is assigned here, just before the insert.
             If Trim(TextBox1.Text) = "" Then
                 code_post_ = max_code_post()
+                If code_post_ = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextBox2.Focus()
+                    Exit Sub
+                End If
             End If
             accessCmd1.CommandText = "insert into p_poste_sazemani(  code_post, name_post, id_vahed, sharh, id, parentId, sath ,  code_a, code_sh, code_b, code_da, code_dy,code)values(@code_post,@name_post, @id_vahed,@sharh, @id, @parentId, @sath,  @code_a, @code_sh, @code_b, @code_da, @code_dy,@code)"
             accessCmd1.Parameters.AddWithValue("@code_post", code_post_)
