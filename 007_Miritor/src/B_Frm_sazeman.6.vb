@@ -74,6 +74,11 @@ Partial Public Class B_Frm_sazeman
                 ' A new number is taken only when the field is empty. A typed code that does not
                 ' exist yet is inserted as typed.
                 code = max_code_shobe()
+                If code = 0 Then
+                    Pmsgbox.ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    TextboxX_fensaroAll2.Focus()
+                    Exit Sub
+                End If
             End If
             cmd.CommandText = "insert into p_shobe(code_shobe,name_shobe,code_egtesadi,shomare_sabt,address,code_t,code_m,code_k,code_g,sabt,shomare_shobe,flag,code_t2,  code_a, code_sh, code_b, code_da, code_dy,CodeSazman,code_v1,code_v2)values(@code_shobe,@name_shobe,@code_egtesadi,@shomare_sabt,@address,@code_t,@code_m,@code_k,@code_g,@sabt,@shomare_shobe,@flag,@code_t2 ,  @code_a, @code_sh, @code_b, @code_da, @code_dy,@CodeSazman,@code_v1,@code_v2)"
             ' Scope columns are set only on insert. The update keeps the scope in its WHERE clause
