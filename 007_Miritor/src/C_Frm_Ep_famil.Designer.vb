@@ -237,7 +237,7 @@ Partial Class C_Frm_Ep_famil
         Me.TextBox8.ShortcutsEnabled = False
         Me.TextBox8.Size = New System.Drawing.Size(154, 20)
         Me.TextBox8.TabIndex = 204
-        Me.TextBox8.TypeAll = fensaro.TypeAll.numeric
+        Me.TextBox8.TypeAll = fensaro.TypeAll.NumericBaSefr
         '
         'LabelX11
         '

@@ -106,10 +106,9 @@ Public Class C_Frm_Ep_famil
             TextBox8.Focus() : Exit Sub
         End If
 
-        ' The ID is compared by numeric value, so 10 digits are needed with a nonzero first digit.
-        ' For example, 0123456789 has the value 123456789, which is below the limit and rejected.
+        ' The ID must be exactly 10 digits; a leading zero counts, so 0123456789 passes.
         ' MaxLength 10 caps the upper end.
-        If Val(TextBox8.Text) < 1000000000 Then '-------------------------- 'کد ملی نا معتبر '
+        If Len(Trim(TextBox8.Text)) <> 10 Or Trim(TextBox8.Text) Like "*[!0-9]*" Then '-------------------------- 'کد ملی نا معتبر '
 
             Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBox8.Focus() : Exit Sub
@@ -117,7 +116,7 @@ Public Class C_Frm_Ep_famil
         Dim dt As New DataTable
         ' The duplicate national ID check covers only this employee's relatives. It leaves out the
         ' record being saved, so re-saving an unchanged ID passes.
-        dt = objDbfunctions.FunQry(" select code_meli from p_ep_famil where ( code_p ='" & sql_str(Trim(C_Frm_Etlate_persnel12.TextBox1.Text)) & "' and code_famil<> '" & Val(TextBox3.Text) & " ' ) and code_meli ='" & Val(TextBox8.Text) & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry(" select code_meli from p_ep_famil where ( code_p ='" & sql_str(Trim(C_Frm_Etlate_persnel12.TextBox1.Text)) & "' and code_famil<> '" & Val(TextBox3.Text) & " ' ) and code_meli ='" & sql_str(Trim(TextBox8.Text)) & "' ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
 
             Pmsgbox.ShowMessage(1, "کد ملی فوق قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -543,7 +542,7 @@ Public Class C_Frm_Ep_famil
         If e.KeyCode = Keys.Up Then TextBox7.Focus() : Exit Sub
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             If Trim(TextBox8.Text) <> "" Then
-                If Val(TextBox8.Text) < 1000000000 Then '-------------------------- 'کد ملی نا معتبر '
+                If Len(Trim(TextBox8.Text)) <> 10 Or Trim(TextBox8.Text) Like "*[!0-9]*" Then '-------------------------- 'کد ملی نا معتبر '
                     Pmsgbox.ShowMessage(1, "کد ملی نامعتبر می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBox8.Focus() : Exit Sub
                 Else
