@@ -249,7 +249,7 @@ Partial Public Class C_Frm_Etlate_persnel12
         Catch ex As Exception
 
         End Try
-        Dim r2() As Byte = ms.GetBuffer
+        Dim r2() As Byte = ms.ToArray
         ms.Close()
         cmd.Parameters.AddWithValue("@pic", r2)
 
