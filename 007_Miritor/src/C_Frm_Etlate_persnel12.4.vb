@@ -126,6 +126,7 @@ Partial Public Class C_Frm_Etlate_persnel12
             End Try
             ' A null or undecodable image column leaves the picture box empty instead of raising
             ' an error.
+            Dim old_image As Image = PictureBox1.Image
             Try
                 Dim buffer() As Byte = dt.Rows(0)(21)
                 Dim ms As New System.IO.MemoryStream(buffer)
@@ -135,6 +136,7 @@ Partial Public Class C_Frm_Etlate_persnel12
             Catch ex As Exception
                 PictureBox1.Image = Nothing
             End Try
+            If old_image IsNot Nothing Then old_image.Dispose()
 
         Else
             TextBox2.Clear()
@@ -162,7 +164,9 @@ Partial Public Class C_Frm_Etlate_persnel12
             Label3.Visible = False
             ComboBox2.SelectedItem = ComboBox2.Items(0)
             CheckBox8.Checked = False
+            Dim old_image As Image = PictureBox1.Image
             PictureBox1.Image = Nothing
+            If old_image IsNot Nothing Then old_image.Dispose()
             LabelX18.Visible = False
             TextboxX_chekadAll1.Visible = False
             ' This disabling is temporary, because set_sabt_p at the end re-enables this box for
