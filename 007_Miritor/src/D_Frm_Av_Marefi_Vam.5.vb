@@ -373,14 +373,17 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 TextboxX_chekadAll1.Text = code
             Catch exsql As Data.SqlClient.SqlException
                 ' The foreign-key failures are recognised by matching the server's message text.
-                ' Any other SqlException returns False without a message.
+                ' Any other SqlException shows its own message and returns False.
                 If InStr(exsql.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_vam_khososiat_p_av_moarefi_vam'. The conflict occurred in database 'Fensaro', table 'p_av_moarefi_vam', column 'name_vam'.") Then
                     Pmsgbox.ShowMessage(1, "وام فوق توسط کاربر دیگری حذف شده است", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
+                    Return False
                 End If
 
                 If InStr(exsql.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_vam_khososiat_p_estekhdam'. The conflict occurred in database 'Fensaro', table 'p_estekhdam', column 'code_estekhdam'.") Then
                     Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Hand, System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, 0)
+                    Return False
                 End If
+                Pmsgbox.ShowMessage(1, exsql.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ' Returning False keeps the calculation dialog closed, because it needs the code
                 ' of an inserted row.
                 Return False
