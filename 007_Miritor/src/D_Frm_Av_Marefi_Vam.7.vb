@@ -68,7 +68,8 @@ Partial Public Class D_Frm_Av_Marefi_Vam
             cmd.ExecuteNonQuery()
         Catch ex As SqlException
             ' These checks compare the exact text of the SQL Server message. Any change to the
-            ' constraint, database or column names in that text stops them from matching.
+            ' constraint, database or column names in that text stops them from matching, and
+            ' any other SqlException shows its own message and stops the save.
             If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_vam_khososiat_p_av_moarefi_vam'. The conflict occurred in database 'Fensaro', table 'p_av_moarefi_vam', column 'name_vam'.") Then
                 Pmsgbox.ShowMessage(1, "وام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
@@ -77,6 +78,8 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         reset_khososiat()
         Try
