@@ -136,7 +136,8 @@ Partial Public Class D_Frm_Av_Sanavat
 
         Catch ex
             ' Foreign-key failures are recognised only by matching the exact server message text.
-            ' Any change to that wording or to the constraint names sends them to the path below.
+            ' Any change to that wording or to the constraint names sends them to the plain
+            ' message of the error.
             If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_Sanavat_khososiat_p_av_moarefi_Sanavat'. The conflict occurred in database 'Chekad', table 'p_av_moarefi_Sanavat', column 'name_Sanavat'.") <> 0 Then
 
                 Pmsgbox.ShowMessage(1, "سنوات فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -147,12 +148,13 @@ Partial Public Class D_Frm_Av_Sanavat
                     Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Function
                 End If
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Function
             End If
         End Try
 
 
-        ' This runs after any SqlException that matches neither message, as well as after success.
+        ' This runs only after a successful write.
         reset_khososiat()
         Try
             ' Moves to the last grid row and clears its highlight. On an empty grid the index is
