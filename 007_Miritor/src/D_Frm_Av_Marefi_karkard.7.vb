@@ -35,9 +35,11 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             dt_hesab_banki2 = objDbfunctions.FunQry(" select '" & hesab_banki2_a & "','" & hesab_banki2_sh & "','" & hesab_banki2_b & "','" & hesab_banki2_da & "','" & hesab_banki2_dy & "' ", ClsFunction.DataType.DataTable)
         End If
 
+        Try
         If dt_hesab_banki2.Rows.Count > 0 Then
 
-            ' The loop overwrites the shared set_data codes; they are put back after the loop.
+            ' The loop overwrites the shared set_data codes; they are put back after the loop,
+            ' also when the save stops inside it.
             For i As Integer = 0 To (dt_hesab_banki2.Rows.Count - 1)
                 set_data.code_a = dt_hesab_banki2.Rows(i)(0).ToString
                 set_data.code_sh = dt_hesab_banki2.Rows(i)(1).ToString
@@ -112,7 +114,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                     cmd.ExecuteNonQuery()
                 Catch ex2 As SqlClient.SqlException
                     ' Foreign key errors are recognised by matching the server's message text. Any
-                    ' other SqlException is ignored and the loop goes on to the next row.
+                    ' other SqlException shows its own message and stops the save.
                     If InStr(ex2.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_karkard_khososiat_p_av_karkard'. The conflict occurred in database 'Fensaro', table 'p_av_karkard', column 'name_karkard'.") Then
                         Pmsgbox.ShowMessage(1, "کارکرد فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Function
@@ -121,10 +123,14 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                         Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Function
                     End If
+                    Pmsgbox.ShowMessage(1, ex2.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
             Next
         End If
+        Finally
         set_data.code_a = hesab_banki2_a : set_data.code_sh = hesab_banki2_sh : set_data.code_b = hesab_banki2_b : set_data.code_da = hesab_banki2_da : set_data.code_dy = hesab_banki2_dy
+        End Try
 
         reset_khososiat()
         Try
