@@ -129,7 +129,8 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         End If
 
         ' The loop below overwrites the shared fields code_a through code_dy once per council, so
-        ' the current council's codes are kept here and written back after the loop.
+        ' the current council's codes are kept here and written back after the loop, also when
+        ' the save stops inside it.
         Dim code_a1 As String = code_a
         Dim code_sh1 As String = code_sh
         Dim code_b1 As String = code_b
@@ -145,6 +146,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             dt1 = objDbfunctions.FunQry(" select '" & code_a1 & "','" & code_sh1 & "','" & code_b1 & "','" & code_da1 & "','" & code_dy1 & "' ", ClsFunction.DataType.DataTable)
 
         End If
+        Try
         If dt1.Rows.Count > 0 Then
             For i As Integer = 0 To dt1.Rows.Count - 1
 
@@ -219,7 +221,8 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 Catch err_sql As SqlException
                     ' A foreign key failure on the organisation means it was removed after
                     ' validation. The organisation picker is opened and the save ends returning
-                    ' False, leaving Save enabled.
+                    ' False, leaving Save enabled. Any other error shows its own message and ends
+                    ' the save the same way.
                     If InStr(err_sql.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_moarefi_kosorat_p_sazeman'. The conflict occurred in database 'Fensaro'") Then
                         PMsgBox.ShowMessage(1, "سازمان فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         TextBoxX9.Focus()
@@ -228,14 +231,18 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                         F1_Frm_Sazeman.Dispose()
                         Exit Function
                     End If
+                    PMsgBox.ShowMessage(1, err_sql.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
             Next
         End If
+        Finally
         code_a = code_a1
         code_sh = code_sh1
         code_b = code_b1
         code_da = code_da1
         code_dy = code_dy1
+        End Try
         ' Disabling Save makes a repeat call stop at the first check until the form is reset.
         SaveToolStripButton.Enabled = False
         ' Tag now holds the saved name, so the next save of this entry is treated as an update of
