@@ -128,6 +128,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         Else
             pdt = objDbfunctions.FunQry(" select '" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
+        Try
         If pdt.Rows.Count > 0 Then
             For i = 0 To pdt.Rows.Count - 1
                 set_data.code_a = pdt.Rows(i).Item(0).ToString
@@ -202,16 +203,20 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
                         Exit Function
                     End If
+                    Pmsgbox.ShowMessage(1, exept.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
 
 
             Next
         End If
+        Finally
         set_data.code_a = code_a
         set_data.code_sh = code_sh
         set_data.code_b = code_b
         set_data.code_da = code_da
         set_data.code_dy = code_dy
+        End Try
         SaveToolStripButton.Enabled = False
         TextBox2.Tag = Trim(TextBox2.Text)
         TabControl2.SelectedTab = TabItem2
