@@ -22,7 +22,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         End If
 
         ' The loop below overwrites the shared set_data unit codes for each unit. They are
-        ' restored from these copies once the loop completes.
+        ' restored from these copies once the loop completes or the save stops inside it.
         Dim saved_code_a As String = set_data.code_a
         Dim saved_code_sh As String = set_data.code_sh
         Dim saved_code_b As String = set_data.code_b
@@ -42,6 +42,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
 
         End If
 
+        Try
         If dt2.Rows.Count > 0 Then
             Dim k As Integer
 
@@ -127,15 +128,15 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                     cmd.Parameters.AddWithValue("@mah_etabar", 0)
                 End If
 
-                ' Any SqlException other than the two foreign-key cases gets no message, and the
-                ' loop goes on to the next unit.
+                ' Any SqlException other than the two foreign-key cases shows its own message and
+                ' stops the save.
                 Try
                     cmd.ExecuteNonQuery()
                 Catch ex As SqlClient.SqlException
 
                     ' These checks match the server's English message text, including the
                     ' constraint and database names. A renamed constraint or a localized server
-                    ' message falls through to the silent path.
+                    ' message falls through to the plain message of the error.
                     If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_taahodat_khososiat_p_av_moarefi_taahodat'. The conflict occurred in database 'Fensaro', table 'p_av_moarefi_taahodat', column 'name_taahodat'.") <> 0 Then
                         Pmsgbox.ShowMessage(1, "تعهدات فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Sub
@@ -144,16 +145,19 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                         Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         Exit Sub
                     End If
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
             Next
 
         End If
+        Finally
         set_data.code_a = saved_code_a
         set_data.code_sh = saved_code_sh
         set_data.code_b = saved_code_b
         set_data.code_da = saved_code_da
         set_data.code_dy = saved_code_dy
+        End Try
 
         reset_khososiat()
 
