@@ -136,16 +136,17 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
 
             Catch exp As SqlClient.SqlException
                 ' These branches match the exact server message text. Any other SqlException, or
-                ' different wording, shows nothing but still returns False. Non-SQL exceptions are
-                ' not caught here.
+                ' different wording, shows its own message and returns False. Non-SQL exceptions
+                ' are not caught here.
                 If InStr(exp.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_kosorat_khososiat_p_av_moarefi_kosorat'. The conflict occurred in database 'Chekad', table 'p_av_moarefi_kosorat', column 'name_kosorat'.") Then
                     Pmsgbox.ShowMessage(1, "کسورات فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-
+                    Return False
                 End If
                 If InStr(exp.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_kosorat_khososiat_p_estekhdam'. The conflict occurred in database 'Chekad', table 'p_estekhdam', column 'code_estekhdam'.") Then
                     Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-
+                    Return False
                 End If
+                Pmsgbox.ShowMessage(1, exp.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return False
             End Try
 
