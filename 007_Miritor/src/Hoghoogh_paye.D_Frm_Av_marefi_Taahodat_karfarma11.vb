@@ -78,13 +78,16 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             Catch ex As SqlClient.SqlException
                 ' These match SQL Server's message text for the two foreign keys, so any change to
                 ' the constraint names stops these messages from showing. Any other SqlException
-                ' still returns False, but with no message.
+                ' shows its own message and returns False.
                 If 0 <> InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_taahodat_khososiat_p_av_moarefi_taahodat'. The conflict occurred in database 'Chekad', table 'p_av_moarefi_taahodat', column 'name_taahodat'.") Then
                     Pmsgbox.ShowMessage(1, "تعهدات فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Return False
                 End If
                 If 0 <> InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_taahodat_khososiat_p_estekhdam'. The conflict occurred in database 'Chekad', table 'p_estekhdam', column 'code_estekhdam'.") Then
                     Pmsgbox.ShowMessage(1, "نوع استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Return False
                 End If
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return False
             End Try
 
