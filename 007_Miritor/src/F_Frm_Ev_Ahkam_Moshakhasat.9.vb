@@ -174,8 +174,8 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
         Catch ex As SqlClient.SqlException
             ' Errors are recognised by searching the server's message text for constraint names.
             ' The first test needs the full message wording, not just the constraint name. Any
-            ' other SqlException ends the save with no message, and other exception types are not
-            ' caught here.
+            ' other SqlException shows its own message and ends the save, and other exception
+            ' types are not caught here.
             If InStr(ex.Message, "statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_Ev_Ahkam_Moshakhasat_p_etlate_persnel'. The conflict occurred in database 'Fensaro', table 'p_etlate_persnel', column 'code_p'") <> 0 Then
                 Pmsgbox.ShowMessage(1, "پرسنل فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Function
@@ -207,7 +207,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
                 tt3.Focus()
                 Exit Function
             Else
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
             End If
 
