@@ -38,7 +38,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
     Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DataGridView3.KeyDown
         ' Enter on the last row jumps to Save. The tool strip becomes the active control first so
         ' the button can take the selection.
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 AndAlso SaveToolStripButton.Enabled Then
             Me.ActiveControl = BindingNavigator1
             SaveToolStripButton.Select()
 
