@@ -354,9 +354,9 @@ Partial Public Class D_Frm_Av_Sanavat
     End Sub
 
     Private Sub DataGridView3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
-        ' Needs a current row. Enter on the last row moves to Save, but only while saving is
-        ' allowed.
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled = True Then
+        ' Enter on the last row moves to Save, but only while saving is allowed. Without a current
+        ' row nothing happens.
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 AndAlso SaveToolStripButton.Enabled = True Then
             ActiveControl = BindingNavigator1
             SaveToolStripButton.Select()
         End If
