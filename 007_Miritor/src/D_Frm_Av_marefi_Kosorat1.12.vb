@@ -264,7 +264,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
     End Sub
     Private Sub DataGridView3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
         ' Enter on the last employment-type row jumps to Save, but only while saving is allowed.
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 AndAlso SaveToolStripButton.Enabled Then
             Me.ActiveControl = BindingNavigator1
             SaveToolStripButton.Select()
         End If
