@@ -55,7 +55,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
     Private Sub DataGridView3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyDown
         ' Enter on the last row jumps to Save, but only while Save is enabled. The navigator is
         ' made active first so that selecting its button takes keyboard focus.
-        If e.KeyCode = Keys.Enter And DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 And SaveToolStripButton.Enabled = True Then
+        If e.KeyCode = Keys.Enter AndAlso DataGridView3.CurrentRow IsNot Nothing AndAlso DataGridView3.CurrentRow.Index = DataGridView3.Rows.Count - 1 AndAlso SaveToolStripButton.Enabled = True Then
             Me.ActiveControl = Me.BindingNavigator1
             SaveToolStripButton.Select()
         End If
