@@ -243,9 +243,9 @@ Partial Public Class D_Frm_Av_Marefi_Vam
         Dim dt As New DataTable
         ' Every employment type not yet linked to this loan gets a link row carrying the current
         ' code_t, code_m, code_k and code_g, so the grid below always lists all types; a failed
-        ' insert is skipped and the loop goes on.
+        ' insert shows its error and the loop goes on. With no loan name nothing is linked.
         dt = objDbfunctions.FunQry("select code_estekhdam from p_estekhdam where code_estekhdam not in (select code_estekhdam from p_vam_estekhdam_hesab where name_vam=N'" & Replace(Trim(TextBoxX5.Text), "'", "''") & "')", ClsFunction.DataType.DataTable)
-        If dt.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 AndAlso Trim(TextBoxX5.Text) <> "" Then
             For Each m In dt.Rows
                 Dim Pcomand As New SqlClient.SqlCommand
                 Pcomand.Connection = ClsFunction.setcon()
@@ -259,7 +259,7 @@ Partial Public Class D_Frm_Av_Marefi_Vam
                 Try
                     Pcomand.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
 
             Next
