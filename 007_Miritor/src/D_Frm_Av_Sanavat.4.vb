@@ -173,12 +173,13 @@ Partial Public Class D_Frm_Av_Sanavat
     ''' <summary>
     ''' For each employment type not yet linked to the definition in TextBoxX6, this first inserts a
     ''' link row carrying the current code_t..code_g (all 0 after a search reset). It then reloads
-    ''' the grid. A failed insert is swallowed and the loop goes on to the next type.
+    ''' the grid. A failed insert shows its error and the loop goes on to the next type. With no
+    ''' definition name nothing is linked.
     ''' </summary>
     Private Sub dg_show_estekhdam()
         Dim dt As New DataTable
         dt = objDbfunctions.FunQry("select code_estekhdam from p_estekhdam where code_estekhdam not in (select code_estekhdam from p_sanavat_estekhdam_hesab where name_sanavat=N'" & Trim(TextBoxX6.Text).Replace("'", "''") & "')", ClsFunction.DataType.DataTable)
-        If dt.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 AndAlso Trim(TextBoxX6.Text) <> "" Then
             For Each ro As Object In dt.Rows
                 Dim cm As New SqlClient.SqlCommand
                 cm.Connection = ClsFunction.setcon()
@@ -192,6 +193,7 @@ Partial Public Class D_Frm_Av_Sanavat
                 Try
                     cm.ExecuteNonQuery()
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Next
         End If
