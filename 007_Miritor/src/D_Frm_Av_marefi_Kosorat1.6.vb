@@ -11,7 +11,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                             & "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " _
                              & "  )   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
 
-        If d.Rows.Count > 0 Then
+        If d.Rows.Count > 0 AndAlso Trim(TextBoxX5.Text) <> "" Then
             For Each r As Object In d.Rows
                 Dim comm As New SqlCommand
                 comm.Connection = ClsFunction.setcon()
@@ -38,7 +38,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 Try
                     comm.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
             Next
         End If
