@@ -15,9 +15,10 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
     Private Sub dg_show_estekhdam()
         Dim dt As New DataTable
         ' Adds a link row for every employment type in the same company codes that has no row yet
-        ' for this obligation name, so each load fills in any missing types.
+        ' for this obligation name, so each load fills in any missing types. With no name nothing
+        ' is linked.
         dt = objDbfunctions.FunQry("select code_estekhdam from p_estekhdam where code_estekhdam not in (select code_estekhdam from p_taahodat_estekhdam_hesab where " + toPersianSQL(" name_taahodat=N'" & Trim(TextBoxX5.Text).Replace("'", "''") & "' ") + "      and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "'  )      and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "'  ", DataType.DataTable)
-        If dt.Rows.Count > 0 Then
+        If dt.Rows.Count > 0 AndAlso Trim(TextBoxX5.Text) <> "" Then
             For Each r In dt.Rows
                 Dim cmd As New SqlCommand
                 cmd.Connection = setcon()
@@ -45,10 +46,10 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                 cmd.Parameters.AddWithValue("@code_m2", code_m2)
                 cmd.Parameters.AddWithValue("@code_m3", code_m3)
                 Try
-                    ' A failed insert skips only that type; the loop continues.
+                    ' A failed insert shows its error and skips only that type; the loop continues.
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 End Try
 
             Next
