@@ -67,8 +67,9 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         End If
         TextBoxX3.Enabled = True
         dt = objDbfunctions.FunQry("SELECT SysFensaro from p_av_moarefi_mazaya where name_mazaya =N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If dt.Rows.Count > 0 Then
-            ' A SysFensaro item cannot be renamed, deleted or retyped.
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then
+            ' A SysFensaro item cannot be renamed, deleted or retyped. The user's own items hold
+            ' NULL there.
             If dt.Rows(0).Item(0) = True Then
                 deleteToolStripButton.Enabled = False
                 TextBox2.Enabled = False
