@@ -447,4 +447,25 @@ Partial Public Class PayrollTests
                                                    End Sub))
         Assert.Equal(0, rows)
     End Sub
+
+    ' "معرفی مزایا": Edit opens an earning the user made for editing, and Delete, after its name
+    ' was changed, removes it.
+    <Fact>
+    Public Sub EarningTheUserMadeIsEditedAndDeleted()
+        Session()
+        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim editable As Boolean = False
+        Payroll(Earnings(name, "حکمی"),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمزایاوکسواتToolStripMenuItem1")),
+                Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f)
+                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, name)
+                                                       Click(f, "editToolStripButton")
+                                                       editable = Field(Of Control)(f, "TextBox2").Enabled
+                                                       Field(Of Control)(f, "TextBox2").Text = name & " نو"
+                                                       Click(f, "deleteToolStripButton")
+                                                       f.Close()
+                                                   End Sub))
+        Assert.True(editable, String.Join(" / ", Shown))
+        Assert.Equal(0, Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1", name, Scope).Rows.Count)
+    End Sub
 End Class
