@@ -96,7 +96,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 deleteToolStripButton.Enabled = False
                 editToolStripButton.Enabled = True
                 dt = objDbfunctions.FunQry("SELECT SysFensaro from p_av_karkard where name_karkard =N'" & Replace(Trim(TextBox2.Text), "'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
-                If dt.Rows.Count > 0 Then
+                If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then
                     If dt.Rows(0).Item(0) = True Then editToolStripButton.Enabled = False
                 End If
                 NewToolStripButton.Enabled = True
