@@ -91,9 +91,9 @@ Partial Public Class D_Frm_Av_Eydi
                 deleteToolStripButton.Enabled = False
                 editToolStripButton.Enabled = True
                 ' A SysFensaro item can be viewed but never edited, so the edit button stays
-                ' disabled.
+                ' disabled. The user's own items hold NULL there.
                 dt = objDbfunctions.FunQry("SELECT SysFensaro from p_av_moarefi_Eydi where name_Eydi =N'" + Replace(Trim(TextBox2.Text), "'", "''") + "'", ClsFunction.DataType.DataTable)
-                If dt.Rows.Count > 0 Then
+                If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then
                     If dt.Rows(0).Item(0) = True Then
                         editToolStripButton.Enabled = False
                     End If
