@@ -356,10 +356,9 @@ Partial Public Class A_Frm_Etelaate_Bime
 
         dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_hageBime_taminEjtemai where code_makhfi ='" & Val(TextboxX5.Text) & "'", ClsFunction.DataType.DataTable)
 
-        ' This message runs the same lookup that just returned no rows, so the date shown in it is
-        ' empty.
+        ' No row has this code, so the message names the date typed in the date box.
         If dt.Rows.Count < 1 Then
-            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_hageBime_taminEjtemai where code_makhfi ='" & Val(TextboxX5.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(TextBoxX7.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
