@@ -201,7 +201,7 @@ Partial Public Class A_Frm_Etelaate_Bime
     Private Sub delete_khadamat_darmani()
         dt = objDbfunctions.FunQry("SELECT tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(objDbfunctions.FunQry("select tarikh_ejra FROM p_khadamat_darmani where code_makhfi ='" & Val(TextboxX_chekadAll5.Text) & "'", ClsFunction.DataType.[string]).ToString) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Pmsgbox.ShowMessage(1, " تاریخ اجرای " & Trim(TextBoxX27.Text) & " موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق حذف شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
