@@ -160,6 +160,8 @@ Partial Public Class A_Frm_Etelaate_Bime
                 TextboxX_chekadAll6.Focus()
                 Exit Sub
             End If
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' The assigned code is announced only for inserts made from an empty code box.
         If Trim(TextboxX_chekadAll9.Text) = "" Then
