@@ -217,6 +217,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
             Else
                 set_sabt_edit_gorohe_maliati()
+                TextboxX_fensaroAll1.Enabled = True
             End If
         Else
             ' No matching row means the code is free, so entry and save are allowed but delete and
