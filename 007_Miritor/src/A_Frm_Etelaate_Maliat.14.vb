@@ -90,6 +90,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
                 NewToolStripButton.Enabled = True
             Else
                 Call set_sabt_edit_raste()
+                TextboxX_fensaroAll5.Enabled = True
             End If
         Else
             TextboxX_fensaroAll5.Enabled = True
