@@ -246,6 +246,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 newToolStripButton1.Enabled = True
             Else
                 set_sabt_edit_bazneshastegi()
+                TextboxX_chekadAll7.Enabled = True
             End If
         Else
             TextboxX_chekadAll7.Enabled = True
