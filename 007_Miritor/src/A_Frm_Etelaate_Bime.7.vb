@@ -25,6 +25,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 newToolStripButton1.Enabled = True
             Else
                 set_sabt_edit_tamin_ejtemai()
+                TextboxX3.Enabled = True
             End If
         Else
             TextboxX3.Enabled = True
