@@ -81,6 +81,7 @@ Partial Public Class A_Frm_Etelaate_Bime
                 newToolStripButton2.Enabled = True
             Else
                 set_sabt_edit_hageBime_taminEjtemai()
+                TextboxX5.Enabled = True
             End If
         Else
             TextboxX5.Enabled = True
