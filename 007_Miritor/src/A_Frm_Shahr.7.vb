@@ -12,7 +12,8 @@ Partial Public Class A_Frm_Shahr
 
     ''' <summary>
     ''' Left and Right move between this box and TextBoxX13. Enter hands focus to DataGridView1 with
-    ''' its first row selected.
+    ''' its first row selected and current, since dg_select reads CurrentRow (the current cell is
+    ''' the name, as the code column is hidden).
     ''' </summary>
     Private Sub TextboxX_fensaroAll12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxX_fensaroAll12.KeyDown
         If e.KeyCode = Keys.Left Then
@@ -28,6 +29,7 @@ Partial Public Class A_Frm_Shahr
             End Try
             Me.ActiveControl = Me.DataGridView1
             Try
+                Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(0).Cells(1)
                 Me.DataGridView1.Rows(0).Selected = True
             Catch ex As Exception
 
@@ -54,6 +56,7 @@ Partial Public Class A_Frm_Shahr
             End Try
             Me.ActiveControl = Me.DataGridView1
             Try
+                Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(0).Cells(1)
                 Me.DataGridView1.Rows(0).Selected = True
             Catch ex As Exception
 
