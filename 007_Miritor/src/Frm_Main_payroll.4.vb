@@ -121,10 +121,9 @@ out:
         Else
             Try
                 ' Keeps only the host part of the connection's DataSource, the text before the
-                ' first backslash, so "HOST\INSTANCE" is compared as "HOST". Without a backslash,
-                ' IndexOf returns -1 and Substring throws. The catch then leaves both items as
-                ' they were.
-                If Fensaro.set_data.con.DataSource.Substring(0, Fensaro.set_data.con.DataSource.IndexOf("\")) <> My.Computer.Name Then
+                ' first backslash (all of it when there is none), so "HOST\INSTANCE" is compared
+                ' as "HOST".
+                If calriro.ClsFunction.ServerHost(Fensaro.set_data.con.DataSource) <> My.Computer.Name Then
                     ToolStripMenuItem1.Visible = False
                     ToolStripTextBox1.Visible = False
                 End If
