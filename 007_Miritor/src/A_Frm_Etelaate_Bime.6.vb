@@ -121,16 +121,15 @@ Partial Public Class A_Frm_Etelaate_Bime
         ' and a one-character separator.
         If in_Etelate_mahane(0, Val(Mid(TextboxX_chekadAll2.Text, 1, 4)), Val(Mid(TextboxX_chekadAll2.Text, 6, 2)), True, "") = True Then Exit Sub
 
-        ' Only Text is checked for presence, but the stored amounts are taken from Tag below, so
-        ' both must be set.
-        If Trim(TextBoxX_fensaroAll3.Text) = "" Then
+        ' The two amount boxes (TypeAll Mablagh) hold plain digits, which the save reads from Text.
+        If Trim(TextboxX_chekadAll3.Text) = "" Then
             ShowMessage(1, "لطفا حداقل حقوق را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextBoxX_fensaroAll3.Focus()
+            TextboxX_chekadAll3.Focus()
             Exit Sub
         End If
-        If Trim(TextBoxX_fensaroAll4.Text) = "" Then
+        If Trim(TextboxX_chekadAll4.Text) = "" Then
             ShowMessage(1, "لطفا حداکثر حقوق را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            TextBoxX_fensaroAll4.Focus()
+            TextboxX_chekadAll4.Focus()
             Exit Sub
         End If
 
@@ -167,8 +166,8 @@ Partial Public Class A_Frm_Etelaate_Bime
             cmd_savegroup.CommandText = " update p_tamin_ejtemai set tarikh_ejra=@tarikh_ejra,flag=@flag,hadagal_hogug=@hadagal_hogug,hadaksar_hogug=@hadaksar_hogug,sabt=@sabt where code_makhfi='" & Val(TextboxX3.Text) & "' "
         End If
         cmd_savegroup.Parameters.AddWithValue("@tarikh_ejra", Trim(TextboxX_chekadAll2.Text))
-        cmd_savegroup.Parameters.AddWithValue("@hadagal_hogug", Val(TextBoxX_fensaroAll3.Tag))
-        cmd_savegroup.Parameters.AddWithValue("@hadaksar_hogug", Val(TextBoxX_fensaroAll4.Tag))
+        cmd_savegroup.Parameters.AddWithValue("@hadagal_hogug", Val(TextboxX_chekadAll3.Text))
+        cmd_savegroup.Parameters.AddWithValue("@hadaksar_hogug", Val(TextboxX_chekadAll4.Text))
         ' Saving sets sabt=1 and flag=0, undoing the sabt='0', flag='1' marking that edit puts on
         ' the row.
         cmd_savegroup.Parameters.AddWithValue("@sabt", 1)
