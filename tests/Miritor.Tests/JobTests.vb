@@ -468,4 +468,23 @@ Partial Public Class PayrollTests
         Assert.True(editable, String.Join(" / ", Shown))
         Assert.Equal(0, Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1", name, Scope).Rows.Count)
     End Sub
+
+    ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
+    <Fact>
+    Public Sub SocialSecurityPayLimitsAreSaved()
+        Dim day As String = Year & "/06/" & CStr(New Random().Next(10, 29))
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اطلاعاتبیمهToolStripMenuItem")),
+                Window(Of A_Frm_Etelaate_Bime)(Sub(f)
+                                                   Tab(f, "TabControl1", "TabItem2")
+                                                   Field(Of Control)(f, "TextboxX_chekadAll2").Text = day
+                                                   Field(Of Control)(f, "TextboxX_chekadAll3").Text = "5000000"
+                                                   Field(Of Control)(f, "TextboxX_chekadAll4").Text = "20000000"
+                                                   Click(f, "saveToolStripButton1")
+                                                   f.Close()
+                                               End Sub))
+        Dim rows As DataTable = Query("select hadagal_hogug,hadaksar_hogug from p_tamin_ejtemai where tarikh_ejra=@p0", day)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(5000000D, CDec(rows.Rows(0)(0)))
+        Assert.Equal(20000000D, CDec(rows.Rows(0)(1)))
+    End Sub
 End Class
