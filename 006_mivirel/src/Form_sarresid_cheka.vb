@@ -22,8 +22,6 @@ Public Class Form_sarresid_cheka
 
             ' Same date steps as setdrid, so both tabs look the same number of days ahead.
             Dim due As Date = DateAdd(DateInterval.Day, d, Now())
-            dat4 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
-            dat5 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
             dat6 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
             If Val(dtab3.Rows(0)(0).ToString) > 0 Then
                 dtab4 = objDbfunctions.FunQry("SELECT sh_chek, date_chek,mablag  FROM   chek_kol_sh  where date_chek ='" & Replace(dat6, "'", "''") & "'   and (vazeyat=1 ) and salmali='" & Replace(codesalmali, "'", "''") & "' order by date_chek  ", DataType.DataTable)
@@ -54,8 +52,6 @@ Public Class Form_sarresid_cheka
 
             ' Year, month and day all come from the same date value, whatever the culture.
             Dim due As Date = DateAdd(DateInterval.Day, d, Now())
-            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
-            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
             dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
             ' Zero or a negative day count shows nothing and leaves the totals as they were.
             If Val(dtab1.Rows(0)(0).ToString) > 0 Then
