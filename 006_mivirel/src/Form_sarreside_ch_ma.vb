@@ -24,8 +24,6 @@ Public Class Form_sarreside_ch_ma
 
             ' Year, month and day all come from the same date value, whatever the culture.
             Dim due As Date = DateAdd(DateInterval.Day, d, Now)
-            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
-            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
             dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
 
 
