@@ -15,10 +15,8 @@ Public Class Form_sarreside_ch_sha
             dtab1 = DirectCast(objDbfunctions.FunQry("SELECT sarrasid_chek_sh FROM   sabt_asnad  ", ClsFunction.DataType.DataTable), DataTable)
             d = Val(dtab1.Rows(0).Item(0).ToString)
             Dim due As Date = DateAdd(DateInterval.Day, d, Now)
-            dat1 = due.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture)
 
             ' Year, month and day all come from the same date value.
-            dat2 = due.ToString("dd", Globalization.CultureInfo.InvariantCulture)
             dat3 = Form_main.MiladiToShamsi(due.Year, due.Month, due.Day)
 
             ' A setting of zero or below leaves the grid empty and the totals untouched.
