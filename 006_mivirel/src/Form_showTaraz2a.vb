@@ -447,10 +447,17 @@ Public Class Form_showTaraz2a
         End If
         Dim re2 As New taraz_2
         rep_set.seting(re2, "", "", "", "")
-        re2.SetParameterValue("mincode_s", Val(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox59.Text, Form_taraza.TextBox51.Text)))
-        re2.SetParameterValue("maxcode_s", Val(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox54.Text, Form_taraza.TextBox1.Text)))
-        re2.SetParameterValue("mindate", Trim(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox60.Text, Form_taraza.TextBox53.Text)))
-        re2.SetParameterValue("maxdate", Trim(If(Form_taraza.TabControl1.SelectedTab.Name = "TabItem2", Form_taraza.TextBox52.Text, Form_taraza.TextBox2.Text)))
+        If Form_taraza.TabControl1.SelectedTab.Name = "TabItem2" Then
+            re2.SetParameterValue("mincode_s", Val(Form_taraza.TextBox59.Text))
+            re2.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox54.Text))
+            re2.SetParameterValue("mindate", Trim(Form_taraza.TextBox60.Text))
+            re2.SetParameterValue("maxdate", Trim(Form_taraza.TextBox52.Text))
+        Else
+            re2.SetParameterValue("mincode_s", Val(Form_taraza.TextBox51.Text))
+            re2.SetParameterValue("maxcode_s", Val(Form_taraza.TextBox1.Text))
+            re2.SetParameterValue("mindate", Trim(Form_taraza.TextBox53.Text))
+            re2.SetParameterValue("maxdate", Trim(Form_taraza.TextBox2.Text))
+        End If
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = re2
 
