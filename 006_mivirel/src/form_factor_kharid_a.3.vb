@@ -205,10 +205,6 @@ Partial Public Class Form_factor_kharid_a
                 Me.k = DataGridView1.CurrentCell.ColumnIndex
                 Pmsgbox.ShowMessage(1, "لطفا مبلغ واحد را وارد نمایید ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
-            If DataGridView1.RowCount > 0 AndAlso DataGridView1.CurrentCell.ColumnIndex = 7 AndAlso Val(Convert.ToString(DataGridView1.CurrentRow.Cells(7).Value)) = 0 Then
-                Me.j = DataGridView1.CurrentCell.RowIndex
-                Me.k = DataGridView1.CurrentCell.ColumnIndex
-            End If
             check_tadad()
             Dim da As New SqlClient.SqlDataAdapter
             Dim ds As New DataSet
