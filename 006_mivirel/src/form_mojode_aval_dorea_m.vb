@@ -274,14 +274,6 @@ Partial Public Class Form_mojode_aval_dorea_m
                 DataGridView1.CancelEdit()
                 db_show()
 
-                Dim cmd As New SqlClient.SqlCommand
-                cmd.Connection = Form_voroda.con
-                cmd.CommandText = " update mojode_aval_dore_m set falag='1' where code=@code and salmali=@salmali"
-                cmd.CommandType = CommandType.Text
-                cmd.Parameters.AddWithValue("@code", TextBox1.Text)
-                cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
-                cmd.ExecuteNonQuery()
-
                 TextBox22.Text = Trim(TextBox1.Text)
 
             Else
