@@ -339,11 +339,7 @@ Public Class Form_yafte_sanad_kol_a
             End If
         End If
 
-        If Trim(Form_search_sanad_kol_a.TextBox7.Text) <> "" And Trim(Form_search_sanad_kol_a.TextBox12.Text) <> "" Then
-            Me.s2 = ""
-        Else
-            Me.s2 = ""
-        End If
+        Me.s2 = ""
 
         If Val(Replace(Form_search_sanad_kol_a.TextBox5.Text, ",", "")) <> 0 And Val(Replace(Form_search_sanad_kol_a.TextBox4.Text, ",", "")) <> 0 Then
             Me.s3 = "  and (( {sanad.mablag_bad} in " & Val(Replace(Form_search_sanad_kol_a.TextBox5.Text, ",", "")) & " to " & Val(Replace(Form_search_sanad_kol_a.TextBox4.Text, ",", "")) & " and {sanad.mablag_bad} <> 0 ) or  ({sanad.mablag_bas} in " & Val(Replace(Form_search_sanad_kol_a.TextBox5.Text, ",", "")) & " to " & Val(Replace(Form_search_sanad_kol_a.TextBox4.Text, ",", "")) & "))    "
