@@ -256,7 +256,8 @@ Public Class A_Frm_Tatilat
             ' Only the next free code may be typed for a new record. With a maximum of 7, typing 8
             ' is allowed and 9 is rejected. Once codes pass 999 the limit is 0, and a typed code is
             ' then taken as it is.
-            If max_code_tatili() > 0 And Val(Me.TextBox1.Text) > max_code_tatili() Then
+            Dim max_c As Integer = max_code_tatili()
+            If max_c > 0 And Val(Me.TextBox1.Text) > max_c Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_tatili() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.TextBox1.Clear()
                 Me.TextBox1.Focus()
