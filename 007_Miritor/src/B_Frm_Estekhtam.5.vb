@@ -85,7 +85,8 @@ Partial Public Class B_Frm_Estekhtam
             ' A code above max_code_estekhdam() shows an error and returns before the second query
             ' and set_sabt_estekhdam run. Past code 999 max_code_estekhdam() is 0 and a typed code is
             ' looked up as it is.
-            If max_code_estekhdam() > 0 And Val(TextBox1.Text) > max_code_estekhdam() Then
+            Dim max_c As Integer = max_code_estekhdam()
+            If max_c > 0 And Val(TextBox1.Text) > max_c Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_estekhdam() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ' If the box held text, Clear raises TextChanged again, so the lookup runs for
                 ' code 0 before this call returns.
