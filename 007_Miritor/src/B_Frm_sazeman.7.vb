@@ -196,7 +196,8 @@ Partial Public Class B_Frm_sazeman
         Else
             ' A code above max_code_shobe() is refused and the box is cleared; the message names
             ' that limit. Past code 999 max_code_shobe() is 0 and a typed code is looked up as it is.
-            If max_code_shobe() > 0 And Val(TextboxX_fensaroAll1.Text) > max_code_shobe() Then
+            Dim max_c As Integer = max_code_shobe()
+            If max_c > 0 And Val(TextboxX_fensaroAll1.Text) > max_c Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_shobe() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error,
                             MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ' Clearing raises TextChanged again with an empty text, so the handler runs once
