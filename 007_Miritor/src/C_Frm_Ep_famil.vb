@@ -337,7 +337,8 @@ Public Class C_Frm_Ep_famil
         Else
             ' Only codes up to the next free one are accepted. For example, with a max of 4,
             ' typing 6 is refused with "code 5", while 5 starts a new entry.
-            If max_code() > 0 And Val(TextBox3.Text) > max_code() Then
+            Dim max_code_ As Integer = max_code()
+            If max_code_ > 0 And Val(TextBox3.Text) > max_code_ Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox3.Clear()
                 TextBox3.Focus() : Exit Sub
