@@ -373,7 +373,8 @@ Public Class C_Frm_Ep_sabege_kar
         Else
             ' Only an existing code or the next free one is accepted. With codes 1 to 4 stored,
             ' max_code is 5: typing 5 starts a new entry, and typing 7 is rejected.
-            If max_code() > 0 And Val(TextBox3.Text) > max_code() Then
+            Dim max_code_ As Integer = max_code()
+            If max_code_ > 0 And Val(TextBox3.Text) > max_code_ Then
                 Pmsgbox.ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox3.Clear()
                 TextBox3.Focus()
