@@ -316,7 +316,8 @@ Public Class C_Frm_Reshte_tahsili
 
         Else
 
-            If max_code_reshte() > 0 And Val(TextBox1.Text) > max_code_reshte() Then
+            Dim max_code_ As Integer = max_code_reshte()
+            If max_code_ > 0 And Val(TextBox1.Text) > max_code_ Then
                 ShowMessage(1, "کد  " & max_code_reshte() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox1.Clear()
                 TextBox1.Focus()
