@@ -260,7 +260,8 @@ Public Class C_Frm_madarek
         If dt.Rows.Count > 0 Then
             TextBox2.Text = Trim(dt.Rows(0).Item(0).ToString)
         Else
-            If max_code_madrak() > 0 And Val(Me.TextBox1.Text) > max_code_madrak() Then
+            Dim max_code_ As Integer = max_code_madrak()
+            If max_code_ > 0 And Val(Me.TextBox1.Text) > max_code_ Then
 
                 Pmsgbox.ShowMessage(1, "کد  " & max_code_madrak() & " هنوز ثبت نشده است", "خطا", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 TextBox1.Clear()
