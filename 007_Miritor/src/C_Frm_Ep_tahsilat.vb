@@ -401,7 +401,7 @@ Public Class C_Frm_Ep_tahsilat
             TextboxX_chekadAll1.Text = Trim(dt.Rows(0)(9).ToString)
             TextBox6.Text = Trim(dt.Rows(0)(10).ToString)
             TextBox8.Text = Trim(dt.Rows(0)(11).ToString)
-        ElseIf max_code() > 0 And Val(TextBox3.Text) > max_code() Then
+        ElseIf Val(TextBox3.Text) > max_code() AndAlso max_code() > 0 Then
             ShowMessage(1, "کد  " & max_code() & " هنوز ثبت نشده است", "خطا")
             TextBox3.Clear()
             TextBox3.Focus()
