@@ -210,11 +210,10 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             ' magdar='0' are removed, since rows with a positive magdar already blocked the delete
             ' above. The deletes run in one transaction: any error in the chain undoes them all and
             ' shows the "issue date in use" message.
-            objDbfunctions.FunQry(" begin tran begin try delete from p_M_Mohasebe_Hogog  where magdar='0' and  (name_amalkar = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')   and noe_amalkar like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  and olaviat='" & Val(TextboxX_fensaroAll1.Text) & "'      " & _
+            If Not objDbfunctions.funNonQry(" delete from p_M_Mohasebe_Hogog  where magdar='0' and  (name_amalkar = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')   and noe_amalkar like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'  and olaviat='" & Val(TextboxX_fensaroAll1.Text) & "'      " & _
             " delete FROM p_Ev_Etelaate_Mahane where  (name = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "')  and code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and noe like 'M%' and code_estakhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      " & _
             " delete from p_avmazaya_mohasebat where  name_mazaya=N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam ='" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "' and code_khososiat='" & Val(TextboxX_fensaroAll1.Text) & "'     " & _
-            " delete from p_av_mazaya_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_mazaya = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      " & _
-            " commit tran end try begin catch if @@trancount > 0 rollback tran declare @m nvarchar(2048) set @m = ERROR_MESSAGE() raiserror('%s', 16, 1, @m) end catch ", ClsFunction.DataType.[string])
+            " delete from p_av_mazaya_khososiat where code_makhfi='" & Val(TextboxX_fensaroAll1.Text) & "' and name_mazaya = N'" & Replace(Trim(TextBoxX9.Text), "'", "''") & "' and code_estekhdam = '" & Val(Me.DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      ") Then Throw New Exception(objDbfunctions.strerr)
             reset_khososiat()
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, " تاریخ صدور فوق استفاده شده و قابل حذف نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
