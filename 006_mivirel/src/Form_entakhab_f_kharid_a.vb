@@ -121,6 +121,9 @@ Public Class Form_entakhab_f_kharid_a
                 da_f1.SelectCommand.Parameters.AddWithValue("@salmali", Convert.ToString(ds_f1.Tables("sal_mali").Rows(0).Item(0)))
                 da_f1.SelectCommand.CommandType = CommandType.Text
                 da_f1.Fill(ds_f1, "code_f1")
+                ' Numbers continue after the highest line number that survived the delete:
+                ' with 3 as the highest and 4 copied, r runs from 4 to 7.
+                Dim max_r As Integer = CInt(Val(ds_f1.Tables("code_f_b").Compute("Max(r)", "").ToString))
                 For i As Integer = 0 To ds_f1.Tables("factor_kh221").Rows.Count - 1
 
                     Dim cmd As New SqlCommand
@@ -133,9 +136,7 @@ Public Class Form_entakhab_f_kharid_a
                     Else
                         cmd.Parameters.AddWithValue("@code_f_b", Form_factor_b_kharid_A.TextBox1.Text)
                     End If
-                    ' Numbers continue after the highest line number that survived the delete:
-                    ' with 3 as the highest and 4 copied, r runs from 4 to 7.
-                    cmd.Parameters.AddWithValue("@r", CInt(Val(ds_f1.Tables("code_f_b").Compute("Max(r)", "").ToString)) + i + 1)
+                    cmd.Parameters.AddWithValue("@r", max_r + i + 1)
                     ' Source columns are read by position from SELECT *, so positions 1, 3, 4, 5,
                     ' 7, 9, 10, 11 and 12 must stay code_f, code_k, code_a, name_a, mablag_v,
                     ' name_k, vahad, code_k_g and code_k_k.
