@@ -57,15 +57,16 @@ Public Class Form_entakhab_factor_moshtary_a
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "code_f1")
             '----------------------------------
+            ' Numbers continue the kept lines. With 3 as the highest kept number and 2 copied
+            ' ones, r becomes 4 and 5.
+            Dim max_r As Integer = CInt(Val(ds.Tables("code_f_b").Compute("Max(r)", "").ToString))
             For i = 0 To ds.Tables("factor_kh221").Rows.Count - 1
                 Dim com2 As New SqlCommand
                 com2.Connection = Form_voroda.con
                 com2.CommandText = "insert into factor_b_forosh2 " & " ( salmali,code_f_b_f,r,code_f,code_k,name_k,code_a,name_a,vahad,tadad,mablag_v,mablag_k ,code_k_g,code_k_k)values( @salmali,@code_f_b_f,@r,@code_f,@code_k,@name_k,@code_a,@name_a,@vahad,@tadad,@mablag_v,@mablag_k ,@code_k_g,@code_k_k)"
                 com2.Parameters.AddWithValue("@salmali", Val(Form_main.TextBox5.Text))
                 com2.Parameters.AddWithValue("@code_f_b_f", Form_factor_b_forosh_a.TextBox1.Text)
-                ' Numbers continue the kept lines. With 3 as the highest kept number and 2 copied
-                ' ones, r becomes 4 and 5.
-                com2.Parameters.AddWithValue("@r", (CInt(Val(ds.Tables("code_f_b").Compute("Max(r)", "").ToString)) + i + 1))
+                com2.Parameters.AddWithValue("@r", (max_r + i + 1))
                 com2.Parameters.AddWithValue("@code_f", Val(ds.Tables("factor_kh221").Rows(i)(1).ToString))
                 com2.Parameters.AddWithValue("@code_k", Val(ds.Tables("factor_kh221").Rows(i)(3).ToString))
                 com2.Parameters.AddWithValue("@name_k", (ds.Tables("factor_kh221").Rows(i)(4).ToString))
