@@ -214,7 +214,7 @@ Public Class Form_entakhab_entagal_anbar
                 Catch
                 End Try
             End If
-            MsgBox(ex.Message)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
