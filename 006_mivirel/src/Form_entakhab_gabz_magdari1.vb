@@ -217,7 +217,7 @@ Public Class Form_entakhab_gabz_magdari1
                 Catch
                 End Try
             End If
-            MsgBox(ex.Message)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
