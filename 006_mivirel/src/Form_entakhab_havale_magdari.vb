@@ -205,7 +205,7 @@ Public Class Form_entakhab_havale_magdari
 
             Close()
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
