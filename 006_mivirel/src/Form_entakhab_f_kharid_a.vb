@@ -188,7 +188,7 @@ Public Class Form_entakhab_f_kharid_a
                 Me.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
