@@ -86,17 +86,6 @@ Partial Public Class Form_pardakhta
                 db1_show()
                 db_show()
 
-                Dim cmd4 As New SqlCommand
-
-                cmd4.Connection = Form_voroda.con
-
-                ' The lock, already taken above, is set again after the three show routines have loaded the voucher.
-                cmd4.CommandText = " update pardakht1 set falag='1' where code_p=@code_p and salmali=@salmali"
-                cmd4.CommandType = CommandType.Text
-                cmd4.Parameters.AddWithValue("@code_p", TextBox1.Text)
-                cmd4.Parameters.AddWithValue("@salmali", codesalmali)
-
-                cmd4.ExecuteNonQuery()
                 ' Recording the code here is what lets the next code change release this lock.
                 TextBox22.Text = Trim(TextBox1.Text)
 
