@@ -598,7 +598,7 @@ Public Class Form_moro_anbarmval
 
             exc.Visible = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Finally
             Thread.CurrentThread.CurrentCulture = ci
         End Try
