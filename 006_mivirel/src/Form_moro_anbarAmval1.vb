@@ -504,7 +504,7 @@ Public Class Form_moro_anbarAmval1
             oSheet = Nothing
             oXL.Visible = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Finally
             System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
         End Try
