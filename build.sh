@@ -69,6 +69,9 @@ cp -f bin/data/DataEmpty/FENSARO_Data.mdf bin/data/FENSARO_Data.mdf
 # Tests: under Mono, with a virtual display for the forms; the SQL Server stand-in, where it is
 # built, serves the databases.
 export MONO_IOMAP=all
+# Mono's file dialogs open in the last folder used, or in the desktop folder once that one is gone
+# (a test's temporary folder); where the desktop folder is missing, Open refuses every file typed.
+mkdir -p "$HOME/Desktop"
 export NTLM_USER_FILE="$ROOT/obj/sqldata/ntlm_user"
 bash stubs/SqlServer/start.sh || fail=1
 # One virtual display for the whole run: Xvfb picks a free display number and writes it to
