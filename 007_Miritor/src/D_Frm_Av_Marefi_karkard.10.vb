@@ -45,7 +45,9 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 ' inserts.
                 dts_kararkard_copy = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_karkard_khososiat as a " & _
                                                   " where name_karkard=N'" & NamekarkardKoliCopy.Replace("'", "''") & "' and " & _
+                                                  " a.code_a='" & set_data.code_a & "' and a.code_sh='" & set_data.code_sh & "' and a.code_b='" & set_data.code_b & "' and a.code_da='" & set_data.code_da & "' and a.code_dy='" & set_data.code_dy & "' and " & _
                                                   " code_makhfi in (select max(code_makhfi) from p_av_karkard_khososiat where " & _
+                                                  " code_a='" & set_data.code_a & "' and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and " & _
                                                   " name_karkard=N'" & NamekarkardKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
                 If dts_kararkard_copy.Rows.Count > 0 Then
                     If test = False Then
@@ -203,7 +205,7 @@ goto1:
                 ' All inserts go out as a single command after every ticked row is processed. An
                 ' error before this point writes nothing.
                 If cmd <> "" Then
-                    objDbfunctions.FunQry(cmd, ClsFunction.DataType.DataTable)
+                    If Not objDbfunctions.funNonQry(cmd) Then Throw New Exception(objDbfunctions.strerr)
                 End If
 
                 ' The copy buffer is cleared only after a successful run, so a failed paste can be
@@ -212,7 +214,7 @@ goto1:
                 NamekarkardKoliCopy = ""
                 NoekarkardCopy = ""
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
