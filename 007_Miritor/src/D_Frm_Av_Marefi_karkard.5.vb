@@ -84,7 +84,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
     Private Sub Form_Av_Marefi_karkard_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim dtt As New DataTable
-        dtt = objDbfunctions.FunQry("select name_karkard ,code_estekhdam from p_av_karkard_khososiat where sale_sodor='0' or mahe_sodor='0' ", ClsFunction.DataType.DataTable)
+        dtt = objDbfunctions.FunQry("select name_karkard ,code_estekhdam from p_av_karkard_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         If dtt.Rows.Count > 0 Then
             Dim txt As String = ""
             Dim i As Integer = 0
@@ -101,7 +101,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                     Exit Sub
                 End If
             End If
-            objDbfunctions.FunQry("delete from p_av_karkard_khososiat where sale_sodor='0' or mahe_sodor='0' ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_av_karkard_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
         If Trim(Me.TextBox2.Tag) = "" Then Exit Sub
         Dim s2 As String = Me.TabControl2.SelectedTab.Name
