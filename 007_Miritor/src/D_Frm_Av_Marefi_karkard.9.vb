@@ -208,17 +208,17 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 End If
             Next
 
-            ' All inserts go out in one FunQry call. When nothing was checked, no call is made.
+            ' All inserts go out in one transaction. When nothing was checked, no call is made.
             If str <> "" Then
-                objDbfunctions.FunQry(str, ClsFunction.DataType.DataTable)
+                If Not objDbfunctions.funNonQry(str) Then Throw New Exception(objDbfunctions.strerr)
             End If
             dg_show_estekhdam()
             ' Clearing the copy state means every paste needs a fresh copy.
             IdEstekhdamCopy = ""
             IdKhososiyatCoy = ""
         Catch ex As Exception
-            ' Any failure in the paste shows the same row-selection message.
-            Pmsgbox.ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ' Any failure in the paste shows the error's own message.
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End Try
     End Sub
@@ -236,11 +236,16 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
 
             ' Each value goes through Val, so the copy fields hold numeric strings, or "0" for
-            ' blanks.
-            IdEstekhdamCopy = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
-            IdKhososiyatCoy = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
-            salcopy = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
-            mahcopy = Val(DataGridView4.CurrentRow.Cells(11).Value.ToString)
+            ' blanks. All cells are read before any copy field is set, so a missing row keeps the
+            ' last copy whole.
+            Dim newIdEstekhdam = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+            Dim newIdKhososiyat = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
+            Dim newSal = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
+            Dim newMah = Val(DataGridView4.CurrentRow.Cells(11).Value.ToString)
+            IdEstekhdamCopy = newIdEstekhdam
+            IdKhososiyatCoy = newIdKhososiyat
+            salcopy = newSal
+            mahcopy = newMah
             ' The work-time name comes from TextBoxX9, not from the grid.
             NamekarkardCopy = TextBoxX9.Text.Trim
 
