@@ -238,7 +238,7 @@ Partial Public Class D_Frm_Av_Morakhasi
             , "", "")
             ' LIKE with both wildcards accepts any work item whose name contains the typed text,
             ' filtered to this category and hidden code.
-            dt.DefaultView.RowFilter = " name_karkard like '%" & Trim(TextBoxX1.Text) & "%' and code_estekhdam='" & code_estekhdam & "' and code_makhfi = '" & code_makhfi_karkard & "' "
+            dt.DefaultView.RowFilter = " name_karkard like '%" & escape_like(Trim(TextBoxX1.Text)) & "%' and code_estekhdam='" & code_estekhdam & "' and code_makhfi = '" & code_makhfi_karkard & "' "
             If dt.DefaultView.Count < 1 Then
 
                 Pmsgbox.ShowMessage(1, "نام مرخصی انتخاب شده معتبر نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -336,6 +336,8 @@ Partial Public Class D_Frm_Av_Morakhasi
                         F1_Frm_Av_karkard.Dispose()
                         Exit Function
                     End If
+                    Pmsgbox.ShowMessage(1, se.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Function
                 End Try
                 ' Disabling the button makes the guard at the top stop repeat saves. Writing the
                 ' code back means a later save is treated as an update of this row.
@@ -348,6 +350,21 @@ Partial Public Class D_Frm_Av_Morakhasi
         End If
 
 
+    End Function
+
+    Private Function escape_like(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
     End Function
 
 End Class
