@@ -134,9 +134,9 @@ Partial Public Class D_Frm_Av_Morakhasi
         End Select
 
         ' Closing from the attributes tab clears the flag that was set on leaving the first tab.
-        ' Rows whose sabt is not '1' keep their flag.
+        ' This applies whatever the row's sabt value is.
         If TabControl2.SelectedTab.Name <> "TabItem1" Then
-            objDbfunctions.FunQry("update p_av_moarefi_morakhasi set flag='0' where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "' and sabt = '1'", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("update p_av_moarefi_morakhasi set flag='0' where code_morakhasi ='" & Val(TextboxX_fensaroAll1.Text) & "'", ClsFunction.DataType.DataTable)
 
         End If
     End Sub
