@@ -16,7 +16,7 @@ Public Class D_Frm_Av_Morakhasi_Entegal
             code_sal_gabl.Text = Val(dt.Rows(0)(0).ToString)
             code_sal_gabl.Enabled = False
         Else
-            code_sal_gabl.Enabled = True
+            code_sal_gabl.Enabled = CType(objDbfunctions.FunQry("SELECT name from p_sal_mali where  code < '" & id_salmali & "' ", DataType.DataTable), DataTable).Rows.Count > 0
         End If
         ' Setting a space before clearing makes TextChanged fire even when the box was already
         ' empty. That handler is what empties the grid and resets the toolbar state through
@@ -912,9 +912,11 @@ Public Class D_Frm_Av_Morakhasi_Entegal
 
         End Try
 
-        ' The rows have been reordered, so the saved balances are written into columns 3–5 again
-        ' row by row.
-        Call add_Data_to_dg()
+        ' The rows have been reordered, so when columns 3–5 are not bound, the saved balances are
+        ' written into them again row by row.
+        If Not DataGridView1.Columns(3).IsDataBound Then
+            Call add_Data_to_dg()
+        End If
 
     End Sub
 
