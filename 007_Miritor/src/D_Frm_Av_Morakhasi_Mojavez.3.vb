@@ -104,6 +104,9 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
         dt_m_gabli = objDbfunctions.Exec_SP(2, "morakhasie_motabar", "@sal_rooz", Mid(tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 1, 4), "@mah_rooz", Mid(tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 6, 2), "", 0, "", "")
         Dim dv As DataView = dt_m_gabli.DefaultView
         dv.RowFilter = " code_estekhdam='" & code_estekhdam_girande & "' and code_morakhasi='" & code_morakhasi & "' "
+        If dv.Count = 0 Then
+            Return False
+        End If
         ' The megyas text picks the yearly check; every other value goes to the monthly check.
         If Trim(dt_m_gabli.DefaultView(0)("megyas").ToString) = "سالانه" Then
             Return mande_gabel_estefade_salane()
