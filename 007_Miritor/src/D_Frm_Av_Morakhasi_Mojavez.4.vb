@@ -18,9 +18,9 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
         Dim mahe_start_mojavez As Integer
         ' This picks the month of the earlier of date_start and in_date. It relies on fixed-width
         ' dates with the month at positions 6-7, so text order matches date order. If both dates
-        ' are equal or both are empty, this stays 0 and every month takes the uncapped branch
+        ' are empty, this stays 0 and every month takes the uncapped branch
         ' below.
-        If Trim(date_start.Text) < Trim(in_date.Text) And date_start.Text <> "" And in_date.Text <> "" Then
+        If Trim(date_start.Text) <= Trim(in_date.Text) And date_start.Text <> "" And in_date.Text <> "" Then
             mahe_start_mojavez = Val(Mid(Trim(date_start.Text), 6, 2))
 
         Else
@@ -116,8 +116,8 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
             ' leave lies wholly in the month, or it is hourly leave dated in it. False0--...>
             ' means the leave starts here and runs past the month. False<...> means it covers the
             ' whole month. False<...---0 means it began earlier and ends here. False rows clip
-            ' their dates to the month and put the holiday count in column 0. UNION drops
-            ' duplicate rows, so two records that produce identical columns count once.
+            ' their dates to the month and put the holiday count in column 0. UNION ALL keeps
+            ' duplicate rows, so two records that produce identical columns each count.
             dt = objDbfunctions.FunQry("select  " _
                                                        & "case when (start_date BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' AND '" & mah_gozashte_ender_shoro_mojavez _
                                                        & "') then  jam_rooz -  (SELECT  COUNT(*) AS tatilat " _
@@ -134,7 +134,7 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                                                        & "and (((start_date BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' and '" & mah_gozashte_ender_shoro_mojavez & "' ) " _
                                                        & "and (end_date BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' and '" & mah_gozashte_ender_shoro_mojavez & "' )) " _
                                                        & "or in_date BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' and '" & mah_gozashte_ender_shoro_mojavez & "' ) " _
-                                                       & "UNION " _
+                                                       & "UNION ALL " _
                                                        & " SELECT  " _
                                                        & " (SELECT  COUNT(*) AS tatilat FROM p_tagvim_rooz WHERE  salmali = '" & id_salmali & "' AND code_estekhdam = '" & code_estekhdam_girande & "' " _
                                                        & "AND (date_rooz BETWEEN start_date AND '" & mah_gozashte_ender_shoro_mojavez & "') AND name_tatili <> N'هیچکدام') AS rooz_rafte," _
@@ -145,7 +145,7 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                                                        & " and (code_morakhasi = '" & code_morakhasi & "') " _
                                                        & "and (start_date BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' and '" & mah_gozashte_ender_shoro_mojavez & "' ) " _
                                                        & "and (end_date>'" & mah_gozashte_ender_shoro_mojavez & "') " _
-                                                       & " UNION " _
+                                                       & " UNION ALL " _
                                                        & " SELECT  " _
                                                        & " (SELECT  COUNT(*) AS tatilat FROM p_tagvim_rooz WHERE  salmali = '" & id_salmali & "' AND code_estekhdam = '" & code_estekhdam_girande & "' " _
                                                        & "AND (date_rooz BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' AND '" & mah_gozashte_ender_shoro_mojavez & "') AND name_tatili <> N'هیچکدام') AS rooz_rafte," _
@@ -156,7 +156,7 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                                                        & "and (code_morakhasi = '" & code_morakhasi & "') " _
                                                        & "and (start_date <'" & mah_gozashte_ender_payoone_mojavez & "') " _
                                                        & "and (end_date>'" & mah_gozashte_ender_shoro_mojavez & "') " _
-                                                       & " UNION " _
+                                                       & " UNION ALL " _
                                                        & " SELECT  " _
                                                        & "(SELECT   COUNT(*) AS tatilat FROM p_tagvim_rooz WHERE  salmali = '" & id_salmali & "' AND code_estekhdam = '" & code_estekhdam_girande & "' " _
                                                        & "AND (date_rooz BETWEEN '" & mah_gozashte_ender_payoone_mojavez & "' AND end_date) AND name_tatili <> N'هیچکدام') AS rooz_rafte," _
