@@ -149,6 +149,9 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                 F1_Frm_Av_persnel_motabar_vam.ShowDialog()
                 F1_Frm_Av_persnel_motabar_vam.Dispose()
                 Exit Sub
+            Else
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                Exit Sub
             End If
         End Try
         ' The assigned number is announced only for new entries saved without a typed number.
