@@ -378,7 +378,7 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
         Dim dt As New DataTable
         ' If a saved record already has the current number in TextBox5, the name, hokm and
         ' employment code come from that record, and the typed employee code is not used.
-        dt = objDbfunctions.FunQry("select name_p,sh_hokm,code_estakhdam from p_morakhasi_mojavez_show where shomare = '" & Val(TextBox5.Text) & "' ", ClsFunction.DataType.DataTable)
+        dt = objDbfunctions.FunQry("select name_p,sh_hokm,code_estakhdam from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and shomare = '" & Val(TextBox5.Text) & "' ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             TextBox7.Text = Trim(dt.Rows(0).Item(0).ToString)
             sh_hokm = Trim(dt.Rows(0).Item(1).ToString)
