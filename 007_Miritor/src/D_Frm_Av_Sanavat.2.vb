@@ -43,6 +43,7 @@ Partial Public Class D_Frm_Av_Sanavat
                     End If
                     If InStr(ex.Message, " statement conflicted with COLUMN FOREIGN KEY constraint 'FK_p_av_kosorat_khososiat_p_estekhdam'. The conflict occurred in database 'Chekad', table 'p_estekhdam', column 'code_estekhdam'.") Then
                     End If
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Return False
                 End Try
 
