@@ -360,7 +360,7 @@ Public Class D_Frm_Av_Sanavat_Avalye
     End Sub
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         If Trim(TextBox1.Text) <> "" Then
-            s1 = " and code_p like'%" & Trim(TextBox1.Text) & "%' "
+            s1 = " and code_p like'%" & sqlText(Trim(TextBox1.Text)) & "%' "
         Else
             s1 = ""
         End If
@@ -368,7 +368,7 @@ Public Class D_Frm_Av_Sanavat_Avalye
     End Sub
     Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If Trim(TextBox2.Text) <> "" Then
-            s1 = " and  " & toPersianSQL(" name_p like'%" & Trim(TextBox2.Text) & "%' ")
+            s1 = " and  " & toPersianSQL(" name_p like'%" & sqlText(Trim(TextBox2.Text)) & "%' ")
         Else
             s1 = ""
         End If
@@ -471,7 +471,7 @@ Public Class D_Frm_Av_Sanavat_Avalye
 
                     dt = objDbfunctions.FunQry("select code_p from p_av_sanavat_avaleDore where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "'", DataType.DataTable)
                     If dt.Rows.Count > 0 Then
-                        objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set sal='" & Val(DataGridView1.CurrentCell.Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ")
+                        If Not objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set sal='" & Val(DataGridView1.CurrentCell.Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ") Then Throw New Exception(objDbfunctions.strerr)
                     End If
                 Case 3
                     If (Trim(DataGridView1.CurrentCell.Value.ToString) <> "" And Trim(DataGridView1.CurrentCell.Value.ToString) <> "0" And Len(DataGridView1.CurrentRow.Cells(2).Value.ToString) < 4) Then
@@ -506,7 +506,7 @@ Public Class D_Frm_Av_Sanavat_Avalye
                     End If
                     dt = objDbfunctions.FunQry("select code_p from p_av_sanavat_avaleDore where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "'", DataType.DataTable)
                     If dt.Rows.Count > 0 Then
-                        objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set mah='" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "' where code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ")
+                        If Not objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set mah='" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "' where code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ") Then Throw New Exception(objDbfunctions.strerr)
                     End If
                 Case 4
                     DataGridView1.CurrentCell.Value = Val(DataGridView1.CurrentCell.Value.ToString)
@@ -541,9 +541,9 @@ Public Class D_Frm_Av_Sanavat_Avalye
                     End If
                     dt = objDbfunctions.FunQry("select code_p from p_av_sanavat_avaleDore where code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "'", DataType.DataTable)
                     If dt.Rows.Count < 1 Then
-                        objDbfunctions.funNonQry("insert into p_av_sanavat_avaleDore (sal,mah,mablag,code_p) values('" & Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "','" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "','" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "',N'" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ) ")
+                        If Not objDbfunctions.funNonQry("insert into p_av_sanavat_avaleDore (sal,mah,mablag,code_p) values('" & Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "','" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "','" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "',N'" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ) ") Then Throw New Exception(objDbfunctions.strerr)
                     Else
-                        objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set mablag='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ")
+                        If Not objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set mablag='" & Val(DataGridView1.CurrentRow.Cells(4).Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ") Then Throw New Exception(objDbfunctions.strerr)
                     End If
 
                 Case 5
@@ -577,12 +577,13 @@ Public Class D_Frm_Av_Sanavat_Avalye
                     End If
                     dt = objDbfunctions.FunQry("select code_p from p_av_sanavat_avaleDore where code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "'", DataType.DataTable)
                     If dt.Rows.Count < 1 Then
-                        objDbfunctions.funNonQry("insert into p_av_sanavat_avaleDore (sal,mah,kasre_rooz,code_p) values('" & Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "','" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "','" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "',N'" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ) ")
+                        If Not objDbfunctions.funNonQry("insert into p_av_sanavat_avaleDore (sal,mah,kasre_rooz,code_p) values('" & Val(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "','" & set_shomare_mah(Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString)) & "','" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "',N'" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ) ") Then Throw New Exception(objDbfunctions.strerr)
                     Else
-                        objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set kasre_rooz='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ")
+                        If Not objDbfunctions.funNonQry("update p_av_sanavat_avaleDore set kasre_rooz='" & Val(DataGridView1.CurrentRow.Cells(5).Value.ToString) & "' where  code_p = '" & sqlText(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "' ") Then Throw New Exception(objDbfunctions.strerr)
                     End If
             End Select
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
 
