@@ -68,7 +68,8 @@ Public Class D_Frm_Av_Sanavat_Tarikh
                     cmd.ExecuteNonQuery()
             End Select
         Catch ex As Exception
-
+            insel = -1
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
         End Try
     End Sub
     Private Sub sabt()
@@ -446,10 +447,24 @@ Public Class D_Frm_Av_Sanavat_Tarikh
             TextBox1.Focus()
         End If
     End Sub
+    Private Function escape_like(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         If Trim(TextBox1.Text) <> "" Then
             ' Appended to the type filter in dg_show as a DataView RowFilter clause.
-            s1 = " and code_p like'%" & Trim(TextBox1.Text) & "%' "
+            s1 = " and code_p like'%" & escape_like(Trim(TextBox1.Text)) & "%' "
         Else
             s1 = ""
         End If
@@ -457,7 +472,7 @@ Public Class D_Frm_Av_Sanavat_Tarikh
     End Sub
     Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If Trim(TextBox2.Text) <> "" Then
-            s1 = " and  " & toPersianSQL(" name_p like'%" & Trim(TextBox2.Text) & "%' ")
+            s1 = " and  " & toPersianSQL(" name_p like'%" & escape_like(Trim(TextBox2.Text)) & "%' ")
         Else
             s1 = ""
         End If
@@ -697,7 +712,7 @@ Public Class D_Frm_Av_Sanavat_Tarikh
         End If
 
         ' Only rows with an empty date are filled, so existing dates are never overwritten.
-        ' Because those rows are assumed to have no stored record, only an insert is tried.
+        ' A stored record with an empty date is updated; otherwise a new record is inserted.
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
 
             If Trim(DataGridView1.Rows(i).Cells(2).Value.ToString) = "" Or DataGridView1.Rows(i).Cells(2).Value Is Nothing Then
@@ -710,17 +725,17 @@ Public Class D_Frm_Av_Sanavat_Tarikh
                 Dim cmd As New SqlClient.SqlCommand
                 cmd.Connection = setcon()
                 cmd.CommandType = CommandType.Text
-                cmd.CommandText = " insert into p_av_sanavat_tarikh(tarikh,code_p)values(@tarikh,@code_p)"
+                cmd.CommandText = " if exists(select code_p from p_av_sanavat_tarikh where code_p = @code_p) update p_av_sanavat_tarikh set tarikh=@tarikh where code_p = @code_p else insert into p_av_sanavat_tarikh(tarikh,code_p)values(@tarikh,@code_p)"
                 cmd.Parameters.AddWithValue("@code_p", CStr(Trim(DataGridView1.Rows(i).Cells(0).Value.ToString)))
                 cmd.Parameters.AddWithValue("@tarikh", tarikh_baraye_kopi)
 
                 Try
                     cmd.ExecuteNonQuery()
+                    DataGridView1.Rows(i).Cells(2).Value = tarikh_baraye_kopi
                 Catch ex As Exception
-
+                    ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                    Exit For
                 End Try
-
-                DataGridView1.Rows(i).Cells(2).Value = tarikh_baraye_kopi
             End If
         Next
 
