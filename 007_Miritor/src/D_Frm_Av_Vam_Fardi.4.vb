@@ -14,7 +14,7 @@ Partial Public Class D_Frm_Av_Vam_Fardi
 
 
         If e.KeyCode = Keys.Up Then
-            t2.Focus()
+            t1.Focus()
         End If
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             t3.Focus()
@@ -268,7 +268,7 @@ Partial Public Class D_Frm_Av_Vam_Fardi
         ' skips this.
         If Val(tt11.Text) > 0 Then
             Dim dt2 As New DataTable
-            dt2 = objDbfunctions.FunQry(" select mablag from moror_dasta_chek    where code_gb ='" & Val(g2) & "'  and  code_kb ='" & Val(k2) & "'and code_mb ='" & Val(m2) & "' and  code_tb ='" & Val(t12) & "'and  code_t2b ='" & Val(t22) & "'   and sh_chek='" & Val(tt1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+            dt2 = objDbfunctions.FunQry(" select mablag from moror_dasta_chek    where code_gb ='" & Val(g2) & "'  and  code_kb ='" & Val(k2) & "'and code_mb ='" & Val(m2) & "' and  code_tb ='" & Val(t12) & "'and  code_t2b ='" & Val(t22) & "'   and sh_chek='" & Val(tt11.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt2.Rows.Count > 0 Then
                 Dim cmd As New SqlCommand
                 cmd.Connection = ClsFunction.setcon
