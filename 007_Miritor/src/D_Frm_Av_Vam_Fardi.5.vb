@@ -91,7 +91,7 @@ Partial Public Class D_Frm_Av_Vam_Fardi
                 dgshow2()
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, Windows.Forms.MessageBoxDefaultButton.Button1, Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub DataGridView3_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellEndEdit
@@ -104,10 +104,10 @@ Partial Public Class D_Frm_Av_Vam_Fardi
                 a1 += Val(DataGridView3.Rows(i1).Cells(2).Value.ToString)
 
                 Dim dt1 As New DataTable
-                ' This paid test requires the payroll deduction to equal the row's current
-                ' instalment amount, and filters by employee and loan type only.
+                ' This paid test matches the one used when the grid is loaded: a positive payroll
+                ' deduction for this employee, loan type and branch.
                 dt1 = objDbfunctions.FunQry("select magdar from " & _
-                                            "   p_M_Mohasebe_Hogog  where magdar =N'" & Val(DataGridView3.Rows(i1).Cells(3).Value.ToString) & "'  and   sal_jari =N'" & Val(DataGridView3.Rows(i1).Cells(0).Value.ToString) & "'  and  mah_jari =N'" & Val(DataGridView3.Rows(i1).Cells(6).Value.ToString) & "'  and  name_amalkar =N'" & t3.Text.Replace("'", "''") & "'  and   code_p =N'" & SqlText(t4.Tag.ToString.Trim) & "' and  SUBSTRING(noe_amalkar, 1, 1) ='o'      ", ClsFunction.DataType.DataTable)
+                                            "   p_M_Mohasebe_Hogog  where magdar >0  and   sal_jari =N'" & Val(DataGridView3.Rows(i1).Cells(0).Value.ToString) & "'  and  mah_jari =N'" & Val(DataGridView3.Rows(i1).Cells(6).Value.ToString) & "'  and  name_amalkar =N'" & t3.Text.Replace("'", "''") & "'  and   code_p =N'" & SqlText(t4.Tag.ToString.Trim) & "'  and    code_a='" & SqlText(code_a) & "'  and code_sh='" & SqlText(code_sh) & "' and code_b='" & SqlText(code_b) & "' and code_da='" & SqlText(code_da) & "' and code_dy='" & SqlText(code_dy) & "'  and  SUBSTRING(noe_amalkar, 1, 1) ='o'      ", ClsFunction.DataType.DataTable)
 
                 If dt1.Rows.Count > 0 Then
                     DataGridView3.Rows(i1).Cells(4).Value = "پرداخت شده"
