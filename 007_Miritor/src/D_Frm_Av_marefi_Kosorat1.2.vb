@@ -47,6 +47,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         dt = objDbfunctions.FunQry("SELECT name_kosorat, noe_kosorat,code_sazeman,'' as code_h,'' as name_h,sort,code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2,  code_m1,   code_m2, code_m3 from p_av_moarefi_kosorat       where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & s2 & " ORDER BY sort ", ClsFunction.DataType.DataTable)
 
         If dt.Rows.Count > 0 Then
+            Dim lookupError As String = ""
             For lg As Integer = 0 To dt.Rows.Count - 1
                 Dim s As String = ""
                 Dim s3 As String = ""
@@ -59,12 +60,19 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                         s3 = s3 & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(dt.Rows(lg).Item("code_v1").ToString) & "' and code_m='" & Val(dt.Rows(lg).Item("code_v2").ToString) & "' and code_m1='" & Val(dt.Rows(lg).Item("code_m1").ToString) & "' and code_m2='" & Val(dt.Rows(lg).Item("code_m2").ToString) & "' and code_m3='" & Val(dt.Rows(lg).Item("code_m3").ToString) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.string)
                     End If
 
+                    ' A deduction with no account finds no row (Nothing), which leaves both
+                    ' fields empty; only a failed query is reported after the loop.
+                Catch ex As SqlClient.SqlException
+                    lookupError = ex.Message
                 Catch ex As Exception
 
                 End Try
                 dt.Rows(lg).Item("code_h") = s
                 dt.Rows(lg).Item("name_h") = s3
             Next
+            If lookupError <> "" Then
+                Pmsgbox.ShowMessage(1, lookupError, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
 
         End If
 
