@@ -113,7 +113,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         Ch1.Enabled = True
         ' A matching row in p_av_kosorat_khososiat locks both CheckBx3 and ComboBox6. Otherwise
         ' ComboBox6 is enabled only while CheckBx3 is unchecked.
-        dt = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_kosorat_khososiat where name_kosorat=N'" & Val(TextBox2.Text) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_kosorat_khososiat where name_kosorat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
         If dt.Rows.Count < 1 Then
             CheckBx3.Enabled = True
             If CheckBx3.Checked = True Then
@@ -134,7 +134,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         Else
             ButtonX8.Enabled = True
         End If
-        dt = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_moarefi_kosorat where name_kosorat=N'" & Val(TextBox2.Text) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
+        dt = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_moarefi_kosorat where name_kosorat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
         ' When no row is found, Rows(0) throws and this rule is skipped. An olaviat below 9 (for
         ' example 5) blocks delete and locks the name and type.
         Try
