@@ -17,9 +17,10 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                             Exit Sub
                         End If
                     End If
-                    ' This looks the row up by name alone. No result means another user deleted
+                    ' This looks the row up by name within the current code_a, code_sh, code_b,
+                    ' code_da and code_dy. No result means another user deleted
                     ' it, so the fields are reset and nothing is loaded.
-                    dt = objDbfunctions.FunQry("select sabt,Vam,AzHesabShaks from p_av_moarefi_kosorat where name_kosorat = N'" & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString).Replace("'", "''") & "' ", ClsFunction.DataType.DataTable)
+                    dt = objDbfunctions.FunQry("select sabt,Vam,AzHesabShaks from p_av_moarefi_kosorat where name_kosorat = N'" & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString).Replace("'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
                     If dt.Rows.Count < 1 Then
                         Pmsgbox.ShowMessage(1, " ردیف فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         reset_kosorat()
@@ -134,7 +135,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 Exit Sub
             End If
         Catch ex As Exception
-
+            Exit Sub
         End Try
         sabt_jozi_1()
 
