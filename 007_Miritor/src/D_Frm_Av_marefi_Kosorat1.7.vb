@@ -283,7 +283,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         End If
         ' F1 opens the picker only while in edit mode. It first re-checks that the employment code
         ' still exists.
-        If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled And SaveToolStripButton.Visible Then
+        If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled And SaveToolStripButton.Visible And DataGridView3.CurrentRow IsNot Nothing Then
             dt = objDbfunctions.FunQry("SELECT code_estekhdam FROM p_estekhdam where code_estekhdam ='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "کد استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
