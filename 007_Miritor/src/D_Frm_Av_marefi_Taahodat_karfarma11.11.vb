@@ -130,10 +130,10 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                         End If
                     End If
                 Next
-                ' All inserts for all targets go to the database in one call. If that call fails,
-                ' control falls to the catch block below.
+                ' All inserts for all targets go to the database in one transaction. If it fails,
+                ' nothing is written and control falls to the catch block below.
                 If Qrystr <> "" Then
-                    objDbfunctions.FunQry(Qrystr, ClsFunction.DataType.DataTable)
+                    If Not objDbfunctions.funNonQry(Qrystr) Then Throw New Exception(objDbfunctions.strerr)
                 End If
                 dg_show_estekhdam()
                 ' Clearing the copy means a second paste needs a new copy.
@@ -142,8 +142,8 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             End If
 
         Catch ex As Exception
-            ' Every exception, database failures included, shows the same "select a row" message.
-            Call ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ' Every exception, database failures included, shows the error's own message.
+            Call ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
@@ -156,13 +156,17 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             DataGridView4.Columns(2).DataPropertyName = "sale_ejra"
 
             ' When either grid has no current row, CurrentRow is Nothing. The resulting exception
-            ' shows the message below, and the copy fields keep any values already assigned.
-            IdEstekhdamCopy = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
-            IdKhososiyatCoy = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
+            ' shows the message below, and the copy fields keep their previous values.
+            Dim newIdEstekhdam = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+            Dim newIdKhososiyat = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
             ' salcopy and mahcopy come from cells 2 and 13 of the selected property row. They are
             ' the lower bound for the paste checks.
-            salcopy = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
-            mahcopy = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
+            Dim newSal = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
+            Dim newMah = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
+            IdEstekhdamCopy = newIdEstekhdam
+            IdKhososiyatCoy = newIdKhososiyat
+            salcopy = newSal
+            mahcopy = newMah
             NametaahodatCopy = TextBoxX5.Text.Trim
             ' Stored so that the paste step can refuse a different obligation type.
             Noetaahodat = ComboBox6.SelectedIndex
