@@ -17,8 +17,8 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             DataGridView2.EndEdit()
         Catch ex As Exception
         End Try
-        ' Any exception ends the paste with no message. No inserts are sent until the single batch
-        ' near the end, so a failure before that writes nothing.
+        ' Any exception ends the paste with an error message. No inserts are sent until the single batch
+        ' near the end, so a failure before that writes nothing; that batch is one transaction.
         Try
 
             s = ""
@@ -52,8 +52,9 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             Dim kh_sw As Boolean = False
             Dim dtkh As New DataTable
             ' The correlated subquery keeps, for each employee, only the source row with the
-            ' highest code_makhfi. That latest row is what gets copied.
-            dtkh = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_taahodat_khososiat as a  where name_taahodat=N'" & Replace(NametaahodatKoliCopy, "'", "''") & "' and  code_makhfi in (select max(code_makhfi) from p_av_taahodat_khososiat where  name_taahodat=N'" & Replace(NametaahodatKoliCopy, "'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
+            ' highest code_makhfi within the current set_data codes. That latest row is what gets
+            ' copied.
+            dtkh = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_taahodat_khososiat as a  where name_taahodat=N'" & Replace(NametaahodatKoliCopy, "'", "''") & "' and a.code_a='" & set_data.code_a & "'  and a.code_sh='" & set_data.code_sh & "' and a.code_b='" & set_data.code_b & "' and a.code_da='" & set_data.code_da & "' and a.code_dy='" & set_data.code_dy & "' and  code_makhfi in (select max(code_makhfi) from p_av_taahodat_khososiat where  name_taahodat=N'" & Replace(NametaahodatKoliCopy, "'", "''") & "' and a.code_estekhdam=code_estekhdam and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ) ", ClsFunction.DataType.DataTable)
             If dtkh.Rows.Count > 0 Then
                 If kh_sw = False Then
                     For i = 0 To dtkh.Rows.Count - 1
@@ -151,7 +152,7 @@ DoCopy:
             Next
             ' If no target produced an insert, no query is sent.
             If s <> "" Then
-                objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+                If Not objDbfunctions.funNonQry(s) Then Throw New Exception(objDbfunctions.strerr)
             End If
 
             dg_show_taahodat()
@@ -160,7 +161,7 @@ DoCopy:
             NoetaahodatCopy = ""
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
