@@ -189,7 +189,7 @@ k:
         dt = objDbfunctions.FunQry("SELECT sale_sodor,mahe_sodor from p_av_" & frm_name & "_khososiat where  name_" & frm_name & "=N'" & Replace(Trim(TextBoxX16.Text), "'", "''") & "' and code_estekhdam ='" & code_estakhdam & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_makhfi='" & code_khososiat & "'", ClsFunction.DataType.DataTable)
 
         If D_Frm_Av_Marefi_Mazaya1.Visible Then
-            If D_Frm_Av_Marefi_Mazaya1.TextBoxX9.Text.Trim() = "عیدی و پاداش" And NoeMali <> 3 Then
+            If D_Frm_Av_Marefi_Mazaya1.TextBoxX9.Text.Trim() = "عیدی و پاداش" And NoeMali <> 3 And dt.Rows.Count > 0 Then
                 dthour = New DataTable
                 dthour = objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_EydiSarbarg where  code_estakhdam = '" & code_estakhdam & "'  and (sal_jari>'" & Val(dt.Rows(0)(0).ToString) & "' or (sal_jari='" & Val(dt.Rows(0)(0).ToString) & "' and mah_jari>='" & Val(dt.Rows(0)(1).ToString) & "'))     ", ClsFunction.DataType.DataTable)
                 If dthour.Rows.Count > 0 Then
