@@ -170,8 +170,8 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
                     cmd.ExecuteNonQuery()
                 Catch ex As SqlClient.SqlException
                     ' This message match stops the whole loop. Organisations already written stay
-                    ' saved and later ones are skipped. Any other SQL error is passed over and the
-                    ' loop goes on.
+                    ' saved and later ones are skipped. Any other SQL error also stops the loop and
+                    ' shows its own message.
                     If InStr(ex.Message, "which is greater than") Then
                         Pmsgbox.ShowMessage(1, "به علت حجم بسیار بالای اطلاعات ثبت انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         ' The codes are restored before leaving so the form keeps pointing at the
@@ -179,6 +179,9 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
                         code_a = a1 : code_sh = a2 : code_b = a3 : code_da = a4 : code_dy = a5
                         Exit Sub
                     End If
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    code_a = a1 : code_sh = a2 : code_b = a3 : code_da = a4 : code_dy = a5
+                    Exit Sub
                 End Try
             Next
 
