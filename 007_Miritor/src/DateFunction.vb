@@ -213,6 +213,16 @@ Public Class DateFunction
         If rooz = "" Or rooz = "akharin" Then
             Dim y As Integer = Val(mah)
             Dim roozx As Integer = rooz_count(y)
+            If y = 12 Then
+                roozx = 29
+                Try
+                    If IsDate(shamsi_to_miliadi.tabdil(Trim(sal) & "/12/30")) Then
+                        roozx = 30
+                    End If
+                Catch ex As Exception
+
+                End Try
+            End If
             rooz = roozx.ToString
         End If
         If mah.Length < 2 Then
