@@ -94,12 +94,24 @@ Public Class F1_Frm_Av_karkard
         If Trim(TextBoxx4.Text) <> "" Then
             ' Single quotes are doubled so a quote in the search text cannot end the filter
             ' literal early. The surrounding % signs match the name anywhere.
-            s1 = ClsFunction.toPersianSQL(" name_karkard like '%" & Replace(Trim(TextBoxx4.Text), "'", "''") & "%' ")
+            s1 = ClsFunction.toPersianSQL(" name_karkard like '%" & EscapeLike(Replace(Trim(TextBoxx4.Text), "'", "''")) & "%' ")
         Else
             s1 = ""
         End If
         dg_show()
     End Sub
+
+    Private Function EscapeLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
     Private Sub selection()
         ' Sorting and the Right-arrow key clear the selected row, so Enter or F12 does nothing
