@@ -22,13 +22,13 @@ Public Class F1_Frm_Sazeman
         End Try
 
         ' frm_name picks the organisation type to list. Values matching no branch fall to the last
-        ' query, whose LIKE N'%%' matches every non-null type. These include "form_av_kosorat",
-        ' "form_av_vam" and the "B_Frm_Estekhtam_..." values.
+        ' query, whose LIKE N'%%' matches every non-null type. These include "form_av_kosorat"
+        ' and "form_av_vam".
         If frm_name = "Form_Bank" Or frm_name = "Form_ep_bank" Or frm_name = "Frm_list_hogog_bang" Then
             dt = objDbfunctions.FunQry("SELECT name_shobe,shomare_shobe,name_sazeman,code_sazeman,code_shobe from p_sazeman_show where noe = N'" & "بانک" & "' and geyre_faal='" & "0" & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable)
         ElseIf frm_name = "Etelaate_maliati" Then
             dt = objDbfunctions.FunQry("SELECT name_shobe,shomare_shobe,name_sazeman,code_sazeman,code_shobe from p_sazeman_show where noe = N'" & "دارایی" & "' and geyre_faal='" & "0" & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable)
-        ElseIf frm_name = "Form_kargah" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimedarmani" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimebazneshastagi" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimedana" Or frm_name = "code_sazman_bimealborz" Then
+        ElseIf frm_name = "Form_kargah" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimedarmani" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimebazneshastagi" Or frm_name = "F_Frm_Ev_Ahkam_Sayer_bimedana" Or frm_name = "code_sazman_bimealborz" Or frm_name = "B_Frm_Estekhtam_bimedarmani" Or frm_name = "B_Frm_Estekhtam_bimebazneshastagi" Then
             dt = objDbfunctions.FunQry("SELECT name_shobe,shomare_shobe,name_sazeman,code_sazeman,code_shobe from p_sazeman_show where noe = N'" & "بیمه" & "' and geyre_faal='" & "0" & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable)
         Else
             dt = objDbfunctions.FunQry("SELECT name_shobe,shomare_shobe,name_sazeman,code_sazeman,code_shobe from p_sazeman_show WHERE (noe LIKE N'%" & "%') and geyre_faal='" & "0" & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable)
