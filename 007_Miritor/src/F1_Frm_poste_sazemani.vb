@@ -46,6 +46,15 @@ Public Class F1_Frm_poste_sazemani
         ' before lookups start.
         dt = objDbfunctions.FunQry(" SELECT id,name_post + ' واحد ' + name_vahed +'(' + code + ')' as name_post ,parentId,sath,name_vahed FROM p_poste_sazemani_show       where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable)
 
+        ' Rows are then re-sorted by depth, so every parent node exists before its children.
+        dt.Columns.Add("depth", GetType(Integer))
+        For Each r As DataRow In dt.Rows
+            i_path = 0
+            parent_select(Val(r(0).ToString))
+            r("depth") = i_path
+        Next
+        dt = New DataView(dt, "", "depth,parentId,id", DataViewRowState.CurrentRows).ToTable()
+
         For i As Integer = 0 To dt.Rows.Count - 1
             TreeView1.SelectedNode = Nothing
             Dim Node_vahed As New TreeNode()
