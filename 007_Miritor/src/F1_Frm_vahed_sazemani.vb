@@ -49,7 +49,15 @@ Public Class F1_Frm_vahed_sazemani
 
         ' Roots (ParentId -1) sort first, so they are in the tree before any child looks them up.
         dt = objDbfunctions.FunQry(" SELECT id,nod_name,parentId,sath FROM p_vahed_sazemani  where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable)
+        ' A row whose parent is not in the tree yet waits for a later pass.
+        Dim added(dt.Rows.Count - 1) As Boolean
+        Dim progress As Boolean = True
+        Do While progress
+        progress = False
         For i As Integer = 0 To dt.Rows.Count - 1
+            If added(i) OrElse (Val(dt.Rows(i)(2).ToString) <> -1 AndAlso TreeView1.Nodes.Find(Trim(dt.Rows(i)(2).ToString), True).Length = 0) Then Continue For
+            added(i) = True
+            progress = True
             TreeView1.SelectedNode = Nothing
             Dim node As New TreeNode
             ' The id is the node key; Nodes.Item and Nodes.Find look nodes up by Name.
@@ -78,6 +86,7 @@ Public Class F1_Frm_vahed_sazemani
                 TreeView1.Nodes.Add(node)
             End If
         Next i
+        Loop
         TreeView1.CollapseAll()
 
 
