@@ -35,7 +35,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
 
             tb = objDbfunctions.FunQry(" SELECT saat,dagige " & _
-                                                       "from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", ClsFunction.DataType.DataTable)
+                                                       "from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", ClsFunction.DataType.DataTable)
             If tb.Rows.Count > 0 Then
 
 
@@ -455,7 +455,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             End Try
             rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(tb3.Rows(0)(2).ToString.Trim)) = True Then
+            If tb3.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(tb3.Rows(0)(2).ToString.Trim)) = True Then
                 rep.SetParameterValue("mahb", tb3.Rows(0)(2).ToString.Trim)
             ElseIf IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
                 rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
@@ -471,7 +471,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             Form_gozaresh.ShowDialog()
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
