@@ -253,7 +253,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             If noekar = 1 Then
                 meyhvareh_ezafeh_kar = CInt(meyhvareh_ezafeh_kar / 30 * Math.Round(30 / saat_roz * 4, 2))
             End If
-            If Not noekar = 0 Then
+            If Not noekar = 0 AndAlso Not noekar = 1 Then
                 meyhvareh_ezafeh_kar = CInt(meyhvareh_ezafeh_kar / 30 * Math.Round(roz / saat_roz * sa, 2))
             End If
         End If
@@ -308,7 +308,7 @@ Partial Public Class F_Frm_Ev_Ahkam
         rp.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
 
-        If IsDate(shamsi_to_miliadi.tabdil(dta.Rows(0)(2).ToString.Trim)) Then
+        If dta.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dta.Rows(0)(2).ToString.Trim)) Then
             rp.SetParameterValue("mahb", dta.Rows(0)(2).ToString.Trim)
 
         Else
