@@ -34,7 +34,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             If dt4.Rows.Count > 0 Then
                 saat_roz = Math.Round(Val(dt4.Rows(0).Item(0).ToString) + (Val(dt4.Rows(0).Item(1).ToString) / 60), 2)
             End If
-            Dim rep As New rep_hokmMaliNazer2
+            Using rep As New rep_hokmMaliNazer2
             rep_set.seting(rep)
             Dim dt As New DataTable
             dt = objDbfunctions.FunQry("select name_a from astan where code_a='" & Lit(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' ", ClsFunction.DataType.DataTable)
@@ -444,7 +444,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString().Trim)
 
-            If IsDate(shamsi_to_miliadi.tabdil(dt1.Rows(0).Item(2).ToString.Trim)) = True Then
+            If dt1.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt1.Rows(0).Item(2).ToString.Trim)) = True Then
                 rep.SetParameterValue("mahb", dt1.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
@@ -459,8 +459,10 @@ Partial Public Class F_Frm_Ev_Ahkam
             rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & Lit(code_ph) & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & Lit(code_Sh) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Lit(Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim)) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Lit(Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim)) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Lit(Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim)) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Lit(Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim)) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Lit(Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim)) & "'    "
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            End Using
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
