@@ -28,7 +28,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         dtsaat_tanzim = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and " & _
             "code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' " & "      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and " & _
-            "code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", ClsFunction.DataType.DataTable)
+            "code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", ClsFunction.DataType.DataTable)
 
         If dtsaat_tanzim.Rows.Count > 0 Then
 
@@ -68,7 +68,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
 
         Dim NameMadrak As String = "", NameReshte As String = ""
-        Dt = objDbfunctions.FunQry("select name_madrak,name_reshte from     p_ep_tahsilat_show where code_p='" & code_ph & "' and balatarin='1'   and code_a='" & set_data.code_a & "'  and code_sh='" & _
+        Dt = objDbfunctions.FunQry("select name_madrak,name_reshte from     p_ep_tahsilat_show where code_p='" & code_ph.Replace("'", "''") & "' and balatarin='1'   and code_a='" & set_data.code_a & "'  and code_sh='" & _
             set_data.code_sh & "' and " & "code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         If Dt.Rows.Count > 0 Then
@@ -329,7 +329,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             rp.SetParameterValue("dateb", dateb)
 
             rp.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dtenghta.Rows(0).Item(2).ToString.Trim)) Then
+            If dtenghta.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dtenghta.Rows(0).Item(2).ToString.Trim)) Then
                 rp.SetParameterValue("mahb", dtenghta.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) + "/12/30")) Then
