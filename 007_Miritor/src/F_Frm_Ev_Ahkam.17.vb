@@ -4,7 +4,7 @@ Partial Public Class F_Frm_Ev_Ahkam
     ''' <summary>
     ''' Builds one sheet row per grid row: 21 fixed columns, then one Double column per decree-based
     ''' benefit, then their per-employee total, and exports it. Any exception ends the method
-    ''' silently.
+    ''' and its message is shown to the user.
     ''' </summary>
     Sub ErsalExcl() ' send excell hoz eslahi
         Try
@@ -120,6 +120,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                 ClsFunction.ExportToExcelDt(dt1, "")
             End If
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click, فرمت1ToolStripMenuItem1.Click
