@@ -25,7 +25,7 @@ Partial Class F_Frm_Ev_Ahkam
 
         saat_roz = 733 / 100
         T = New DataTable
-        T = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(Me.DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", ClsFunction.DataType.DataTable)
+        T = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(Me.DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", ClsFunction.DataType.DataTable)
         If T.Rows.Count > 0 Then saat_roz = Math.Round(Val(T.Rows(0).Item(0).ToString) + Val(T.Rows(0).Item(1).ToString) / 60, 2)
 
 
@@ -365,7 +365,7 @@ Partial Class F_Frm_Ev_Ahkam
             End Try
             repttt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
-            If IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
+            If D.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
 
                 repttt.SetParameterValue("mahb", D.Rows(0).Item(2).ToString.Trim)
 
@@ -431,7 +431,7 @@ Partial Class F_Frm_Ev_Ahkam
             End Try
             reptt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
-            If IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
+            If D.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(D.Rows(0).Item(2).ToString.Trim)) = True Then
 
                 reptt.SetParameterValue("mahb", D.Rows(0).Item(2).ToString.Trim)
 
