@@ -455,7 +455,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         End Try
         rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString().Trim)
-        If IsDate(tabdil(dt2.Rows(0).Item(2).ToString.Trim)) Then
+        If dt2.Rows.Count > 0 AndAlso IsDate(tabdil(dt2.Rows(0).Item(2).ToString.Trim)) Then
 
             rep.SetParameterValue("mahb", dt2.Rows(0).Item(2).ToString.Trim)
         Else
