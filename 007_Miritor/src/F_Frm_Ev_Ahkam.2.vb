@@ -19,8 +19,8 @@ Partial Public Class F_Frm_Ev_Ahkam
             Exit Sub
         End If
 
-        ' If any cell is empty, the exception is swallowed, so set_data keeps the codes assigned
-        ' before the failing cell.
+        ' If any cell is empty, the user is told and nothing further is done, so no query runs on
+        ' codes left from an earlier selection.
         Try
             set_data.code_a = Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString)
             set_data.code_sh = Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString)
@@ -30,7 +30,8 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             set_data.setSalmali(DateSalentekhabi)
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, "لطفا پرسنل مورد نظر را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
@@ -129,7 +130,8 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             set_data.setSalmali(DateSalentekhabi)
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, "لطفا پرسنل مورد نظر را انتخاب نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
 
