@@ -31,7 +31,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         saat_roz = 7.33
         Dim dt3 As New DataTable
-        dt3 = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", ClsFunction.DataType.DataTable)
+        dt3 = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", ClsFunction.DataType.DataTable)
 
         If dt3.Rows.Count > 0 Then
             saat_roz = Math.Round(Val(dt3.Rows(0).Item(0).ToString) + Val(dt3.Rows(0).Item(1).ToString) / 60, 2)
@@ -411,7 +411,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             ab.SetParameterValue("dateb", tarb)
             ab.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dthokm.Rows(0).Item(2).ToString.Trim)) Then
+            If dthokm.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dthokm.Rows(0).Item(2).ToString.Trim)) Then
                 ab.SetParameterValue("mahb", dthokm.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
@@ -428,6 +428,9 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = ab
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            ab.Close()
+            ab.Dispose()
 
         End If
 
