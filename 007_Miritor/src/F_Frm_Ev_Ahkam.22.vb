@@ -3,7 +3,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
     ''' <summary>
     ''' Builds one export row per grid row from the employee's highest-priority decree and payroll
-    ''' records, then sends the table to Excel. Any exception ends the method without a message and
+    ''' records, then sends the table to Excel. Any exception ends the method with a message and
     ''' without an export.
     ''' </summary>
     Sub ErsalExcl2()
@@ -48,10 +48,10 @@ Partial Public Class F_Frm_Ev_Ahkam
 
 
                 Next
-                dt.Columns.Add("جمع مزایای حکمی", GetType(Double))
 
 
             End If
+            dt.Columns.Add("جمع مزایای حکمی", GetType(Double))
 
             dt.Columns.Add("مبلغ اضافه کار یک ساعت", GetType(Double))
             dt.Columns.Add("مبلغ پرداختی اضافه کار", GetType(Double))
@@ -140,12 +140,12 @@ Partial Public Class F_Frm_Ev_Ahkam
                             Next
                             dt.Rows(i)(cc) = mjm_mzaya
                             cc = cc + 1
-                            Dim count_mrkdr2 As Integer = 0
+                            Dim count_mrkdr2 As Double = 0
                             ' Only the latest month, ordered by sal_jari then mah_jari, is used.
-                            ' CInt rounds the hours to a whole number.
+                            ' The hours keep their fractional part.
                             dtmozaya = objDbfunctions.FunQry("SELECT top(1) magdar  FROM  p_Ev_Etelaate_Mahane  where  name=N'کارکرد اضافه کاری _ ساعت'  and  code_p =N'" & code_p & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ORDER BY sal_jari DESC, mah_jari DESC  ", ClsFunction.DataType.DataTable)
                             If dtmozaya.Rows.Count > 0 Then
-                                count_mrkdr2 = CInt(Val(dtmozaya.Rows(0)(0).ToString()))
+                                count_mrkdr2 = Val(dtmozaya.Rows(0)(0).ToString())
                             End If
                             ' The hour count must be positive to divide by it below. Otherwise
                             ' both overtime cells are 0.
@@ -219,7 +219,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click, فرمت2ToolStripMenuItem.Click
