@@ -125,13 +125,15 @@ Partial Public Class F_Frm_Ev_Ahkam
                             Next
                             ' This is the decree-allowance subtotal only. jam_m keeps growing
                             ' below toward the grand total.
-                            dt2.Rows(i).Item(c) = jam_m
-                            c = c + 1
-                            Dim magdar_asl As Integer = 0
+                            If dt2.Columns.Contains("جمع مزایای حکمی") Then
+                                dt2.Rows(i).Item(c) = jam_m
+                                c = c + 1
+                            End If
+                            Dim magdar_asl As Double = 0
                             ' Takes the overtime hours of the most recent year and month on
                             ' record.
                             dt1 = objDbfunctions.FunQry("SELECT top(1) magdar  FROM  p_Ev_Etelaate_Mahane  where  name=N'کارکرد اضافه کاری _ ساعت'  and  code_p =N'" & Microsoft.VisualBasic.Trim(DataGridView1.GetRow(i).Cells(2).Value.ToString).Replace("'", "''") & "'      and code_a='" & ac1 & "'  and code_sh='" & sh1 & "' and code_b='" & b1 & "' and code_da='" & da1 & "' and code_dy='" & dy1 & "'  ORDER BY sal_jari DESC, mah_jari DESC  ", ClsFunction.DataType.DataTable)
-                            If dt1.Rows.Count > 0 Then magdar_asl = CInt(Val(dt1.Rows(0).Item(0).ToString))
+                            If dt1.Rows.Count > 0 Then magdar_asl = Val(dt1.Rows(0).Item(0).ToString)
                             ' The zero check avoids dividing by zero. With no recorded hours, both
                             ' overtime columns are 0.
                             If magdar_asl > 0 Then
@@ -145,6 +147,11 @@ Partial Public Class F_Frm_Ev_Ahkam
                                     dt2.Rows(i).Item(c) = Val(dt1.Rows(0).Item(0).ToString)
                                     c = c + 1
                                     jam_m = jam_m + Val(dt1.Rows(0).Item(0).ToString)
+                                Else
+                                    dt2.Rows(i).Item(c) = 0
+                                    c = c + 1
+                                    dt2.Rows(i).Item(c) = 0
+                                    c = c + 1
                                 End If
                             Else
                                 dt2.Rows(i).Item(c) = 0
@@ -190,7 +197,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
