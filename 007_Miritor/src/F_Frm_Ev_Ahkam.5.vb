@@ -251,8 +251,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             komak_khobar_obar = Val(d_value.Rows(0)(0).ToString)
             If noekar = 1 Then
                 komak_khobar_obar = CInt(komak_khobar_obar / 30 * Math.Round(30 / saat_roz * 4, 2))
-            End If
-            If noekar <> 0 Then
+            ElseIf noekar <> 0 Then
                 komak_khobar_obar = CInt(komak_khobar_obar / 30 * Math.Round(d_noekar / saat_roz * saat_dar_roz, 2))
             End If
         End If
@@ -305,7 +304,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             oRpt.SetParameterValue("p9", erfagh_Snavati)
             oRpt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
 
-            If IsDate(shamsi_to_miliadi.tabdil(d_madrat.Rows(0)(2).ToString.Trim)) Then
+            If d_madrat.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(d_madrat.Rows(0)(2).ToString.Trim)) Then
                 oRpt.SetParameterValue("mahb", d_madrat.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
@@ -356,7 +355,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             oRpt.SetParameterValue("p8", komak_khobar_pas_andaz)
             oRpt.SetParameterValue("p9", erfagh_Snavati)
             oRpt.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(d_madrat.Rows(0)(2).ToString.Trim)) Then
+            If d_madrat.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(d_madrat.Rows(0)(2).ToString.Trim)) Then
                 oRpt.SetParameterValue("mahb", d_madrat.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
@@ -371,6 +370,12 @@ Partial Public Class F_Frm_Ev_Ahkam
             Form_gozaresh.CrystalReportViewer1.ReportSource = oRpt
         End If
         Form_gozaresh.ShowDialog()
+        Dim shownRpt As ReportDocument = TryCast(Form_gozaresh.CrystalReportViewer1.ReportSource, ReportDocument)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        If shownRpt IsNot Nothing Then
+            shownRpt.Close()
+            shownRpt.Dispose()
+        End If
     End Sub
 
     Private Shared Function EscapeQuotes(ByVal value As String) As String
