@@ -19,7 +19,7 @@ Partial Public Class F_Frm_Ev_Ahkam
         End Try
         saat_roz = 7.33D
         Dim dt_saat_roz As New DataTable
-        dt_saat_roz = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & SqlLiteral(Trim(Mid(DateSodor, 1, 4))) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan<='" & SqlLiteral(Trim(Mid(DateSodor, 1, 4))) & "/12/30' )", DataType.DataTable)
+        dt_saat_roz = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & SqlLiteral(Trim(Mid(DateSodor, 1, 4))) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and  payan<='" & SqlLiteral(Trim(Mid(DateSodor, 1, 4))) & "/12/30' and  payan>='" & SqlLiteral(Trim(Mid(DateSodor, 1, 4))) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", DataType.DataTable)
         If dt_saat_roz.Rows.Count > 0 Then
 
             saat_roz = Math.Round(Val(dt_saat_roz.Rows(0).Item(0).ToString) + Val(dt_saat_roz.Rows(0).Item(1).ToString) / 60, 2)
@@ -355,7 +355,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                 If code_a = "03" Then
 
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -368,7 +368,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
                 Else
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -441,7 +441,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                 If code_a = "03" Then
 
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -454,7 +454,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
                 Else
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -524,7 +524,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                 If code_a = "03" Then
 
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -537,7 +537,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
                 Else
 
-                    If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                    If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                         v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
@@ -609,7 +609,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                     If code_a = "03" Then
 
 
-                        If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                        If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                             v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                         Else
 
@@ -622,7 +622,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
                     Else
 
-                        If IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
+                        If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
                             v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                         Else
 
