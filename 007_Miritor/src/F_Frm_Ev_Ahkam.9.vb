@@ -23,7 +23,7 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         saat_roz = 7.33
         Dim dtsat As New DataTable
-        dtsat = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", ClsFunction.DataType.DataTable)
+        dtsat = objDbfunctions.FunQry(" SELECT saat,dagige from p_tagvim_datagrid   where  code_estekhdam='" & Val(DataGridView2.CurrentRow.Cells(5).Value.ToString.Trim) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and mah=" & Val(Mid(DateSodor, 6, 2)) & " and salmali in (select code from p_sal_mali where  shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01'       and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", ClsFunction.DataType.DataTable)
 
 
         If dtsat.Rows.Count > 0 Then
@@ -298,7 +298,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             elam.SetParameterValue("s8", s8)
             elam.SetParameterValue("s9", s9)
             elam.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dt.Rows(0)(2).ToString.Trim)) Then
+            If dt.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt.Rows(0)(2).ToString.Trim)) Then
                 elam.SetParameterValue("mahb", dt.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
@@ -363,7 +363,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             elam.SetParameterValue("s8", s8)
             elam.SetParameterValue("s9", s9)
             elam.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dt.Rows(0)(2).ToString.Trim)) Then
+            If dt.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt.Rows(0)(2).ToString.Trim)) Then
                 elam.SetParameterValue("mahb", dt.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
