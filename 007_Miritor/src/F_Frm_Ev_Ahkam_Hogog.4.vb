@@ -49,6 +49,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
             ' codes. `s` is appended as extra filter text.
             dt.DefaultView.RowFilter = " code_estekhdam='" & code_estakhdam & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " & s
         Catch ex As Exception
+            dt = New DataTable
         End Try
         If dt.DefaultView.Count > 0 Then
             For i = 0 To dt.DefaultView.Count - 1
@@ -146,7 +147,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                         cmd.Parameters.AddWithValue("@code_b", code_b)
                         cmd.Parameters.AddWithValue("@code_da", code_da)
                         cmd.Parameters.AddWithValue("@code_dy", code_dy)
-                        ' A failed insert is silently ignored. The grid row is updated only after
+                        ' A failed insert is reported to the user. The grid row is updated only after
                         ' ExecuteNonQuery succeeds, so on failure it keeps its old amount and
                         ' olaviat.
                         Try
@@ -155,7 +156,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                             DataGridView1.Rows.Item(i).Cells(1).Value = Val(dt.Rows(0).Item(0).ToString.Trim)
                             DataGridView1.EndEdit()
                         Catch ex As Exception
-
+                            Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         End Try
                     ElseIf set_narmafzar.NoeMali = 3 Then
                         Dim mazaya As New DataTable
@@ -978,7 +979,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                                 DataGridView1.Rows.Item(i).Cells(1).Value = mblgh
                                 DataGridView1.EndEdit()
                             Catch ex As Exception
-
+                                Pmsgbox.ShowMessage(1, ex.Message, "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             End Try
                         End If
 
