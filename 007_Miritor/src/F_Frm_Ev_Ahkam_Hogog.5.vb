@@ -95,11 +95,11 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
             If Val(DataGridView1.CurrentRow.Cells(3).Value.ToString()) > 0 Then
                 ' Commas and Arabic commas are stripped first because Val stops at the first one,
                 ' e.g. "1,250,000" would give 1 instead of 1250000.
-                objDbfunctions.FunQry("update p_Ev_Ahkam_Hogog set mablag='" _
+                If Not objDbfunctions.funNonQry("update p_Ev_Ahkam_Hogog set mablag='" _
                             & Val(DataGridView1.CurrentRow.Cells(1).Value.ToString().Replace(",", "").Replace("،", "")) & "',date_ejra='" _
                             & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString()).Replace("'", "''") & "'" _
                       & " where  code_p=N'" & Trim(t1.Text).Replace("'", "''") & "'      and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " _
-                      & " and  name_mazaya=N'" & Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString()).Replace("'", "''") & "'", DataType.DataTable)
+                      & " and  name_mazaya=N'" & Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString()).Replace("'", "''") & "'") Then Throw New Exception(objDbfunctions.strerr)
             ElseIf Val(DataGridView1.CurrentRow.Cells(1).Value.ToString()) > 0 Then
                 Dim max_olaviat As Integer = max_code()
                 Dim cm As New SqlCommand
@@ -127,17 +127,17 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                     ' branch.
                     DataGridView1.CurrentRow.Cells(3).Value = max_olaviat
                 Catch ex As Exception
-                    objDbfunctions.FunQry("update p_Ev_Ahkam_Hogog set mablag='" _
+                    If Not objDbfunctions.funNonQry("update p_Ev_Ahkam_Hogog set mablag='" _
                              & Val(DataGridView1.CurrentRow.Cells(1).Value.ToString().Replace(",", "").Replace("،", "")) & "',date_ejra='" _
                              & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString()).Replace("'", "''") & "'" _
                        & " where  code_p=N'" & Trim(t1.Text).Replace("'", "''") & "'      and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " _
-                       & " and  name_mazaya=N'" & Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString()).Replace("'", "''") & "'", DataType.DataTable)
+                       & " and  name_mazaya=N'" & Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString()).Replace("'", "''") & "'") Then Throw New Exception(objDbfunctions.strerr)
 
                 End Try
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
         Try
 
