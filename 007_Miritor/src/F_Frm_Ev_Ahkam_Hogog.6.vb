@@ -52,6 +52,8 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
         If dt.Rows.Count < 1 Then
             dt = objDbfunctions.FunQry("SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & anvan & "' and (vaziat=N'تغییر نوع بیمه' or vaziat=N'تغییر نوع مالیات')       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
+                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar & " and code =" & sh_hokm & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+                sabt = True
                 Exit Function
             End If
         End If
@@ -217,7 +219,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
     Private Sub ButtonX4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX4.Click
         dt = objDbfunctions.FunQry("select olaviat FROM p_Ev_Ahkam_Moshakhasat_show where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "' and sh_hokm=N'" & sh_hokm & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and  noe_hokm =N'حقوق'   ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
-            dt = objDbfunctions.FunQry(" SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & anvan & "' and (vaziat=N'تغییر شعبه' or vaziat=N'تغییر نوع مالیات')  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry(" SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & anvan & "' and (vaziat=N'تغییر نوع بیمه' or vaziat=N'تغییر نوع مالیات')       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "سایر عوامل برای حکم مورد نظر غیر فعال است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
                 Exit Sub
