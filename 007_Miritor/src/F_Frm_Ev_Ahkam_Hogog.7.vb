@@ -90,6 +90,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
 
             Exit Sub
         End If
+        Dim pasteFailed As Boolean = False
         If Me.DataGridView1.Rows.Count > 0 Then
             If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات کپی شده جایگذاری شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then
                 Exit Sub
@@ -101,9 +102,9 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                     ' Rows match on the trimmed item name. If the copied data holds the same name
                     ' twice, the later row wins. Grid rows with no match keep their amount.
                     If dtCopy.Rows(k)(0).ToString.Trim = DataGridView1.Rows(i).Cells(0).Value.ToString.Trim Then
-                        ' The grid cell changes before the database write, and any failure below
-                        ' is swallowed, so a row can show the pasted amount while the stored value
-                        ' stays old.
+                        ' The grid cell changes before the database write. If the write fails,
+                        ' the old amount is put back and the failure is reported at the end.
+                        Dim mablagGhabli As Object = DataGridView1.Rows(i).Cells(1).Value
                         DataGridView1.Rows(i).Cells(1).Value = Val(dtCopy.Rows(k)(1).ToString.Trim)
                         Try
                             ' Column 3 holds the row's stored olaviat. Above zero means the row
@@ -154,12 +155,13 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                                         ' unsaved and the next paste tries the insert again.
                                         DataGridView1.Rows(i).Cells(3).Value = max_code1
                                     Catch ex As Exception
-
+                                        Throw
                                     End Try
                                 End If
                             End If
                         Catch ex As Exception
-
+                            DataGridView1.Rows(i).Cells(1).Value = mablagGhabli
+                            pasteFailed = True
                         End Try
 
                     End If
@@ -176,8 +178,12 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
             t4.Text = 0
         End Try
 
-        ' This message appears whenever the paste gets this far, even when the grid was empty or
-        ' no name matched.
+        ' The success message appears whenever the paste gets this far with no failed write, even
+        ' when the grid was empty or no name matched.
+        If pasteFailed Then
+            Pmsgbox.ShowMessage(1, "جایگذاری کامل انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
         Pmsgbox.ShowMessage(1, "جایگذاری انجام شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
     End Sub
@@ -211,7 +217,8 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
             cmdDel.Parameters.AddWithValue("@code_dy", code_dy)
             cmdDel.ExecuteNonQuery()
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, "حذف اطلاعات انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         ' The FrmFlag row for this form, user, decree and org codes is removed along with the
