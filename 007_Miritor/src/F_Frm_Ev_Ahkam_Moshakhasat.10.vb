@@ -34,6 +34,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
         End If
         Dim c As DataTable
         Dim tarikh_v As String
+        Dim hazf_shod As Boolean = False
         c = New DataTable
 
         c = objDbfunctions.FunQry("select olaviat FROM p_Ev_Ahkam_Moshakhasat where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and sh_hokm<>N'" & Replace(Trim(t5.Tag), "'", "''") & "'  and olaviat > (select olaviat FROM p_Ev_Ahkam_Moshakhasat where  sh_hokm =N'" & Replace(Trim(t5.Tag), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  )  ", ClsFunction.DataType.DataTable)
@@ -68,6 +69,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
 
             objDbfunctions.FunQry("delete from p_Ev_Ahkam_Hogog where sh_hokm =N'" & Replace(Trim(t5.Tag), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             objDbfunctions.FunQry("delete from p_Ev_Ahkam_Sayer where sh_hokm =N'" & Replace(Trim(t5.Tag), "'", "''") & "'    and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
+            hazf_shod = True
 
 
 
@@ -91,7 +93,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
                     dt2 = DateAdd(DateInterval.Day, -1, CDate(shamsi_to_miliadi.tabdil(tt7.Text)))
                     day = dt2.Day
                     tarikh_v = Replace(MiladiToShamsi.tabdil(year, month, day), "'", "''")
-                    objDbfunctions.FunQry("update p_Ev_Ahkam_Moshakhasat   set date_atabar='' where date_atabar='" & tarikh_v & "' and   code_p='" & Replace(Trim(t1.Text), "'", "''") & "' and   olaviat in (select max( olaviat) from   p_Ev_Ahkam_Moshakhasat_show   where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and  noe_hokm=N'حقوق' and  date_atabar='" & tarikh_v & "' )", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("update p_Ev_Ahkam_Moshakhasat   set date_atabar='' where date_atabar='" & tarikh_v & "' and   code_p='" & Replace(Trim(t1.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   olaviat in (select max( olaviat) from   p_Ev_Ahkam_Moshakhasat_show   where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and  noe_hokm=N'حقوق' and  date_atabar='" & tarikh_v & "' )", ClsFunction.DataType.DataTable)
 
                 End If
             End If
@@ -128,6 +130,10 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
 
             End If
         Catch ex As Exception
+            If hazf_shod Then
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا")
+                Exit Try
+            End If
             Pmsgbox.ShowMessage(1, " اطلاعات فوق استفاده شده و قابل حذف نمی باشد ", "خطا")
         End Try
 
