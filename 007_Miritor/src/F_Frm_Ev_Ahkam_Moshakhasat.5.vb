@@ -247,6 +247,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
         End If
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Left Then
+            e.Handled = True
             tt3.Focus()
         End If
 
