@@ -269,7 +269,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
         ' If the preceding decree is a leave (any vaziat containing "مرخصی" except
         ' return-from-leave), the next decree must be a return from leave. Its execution date may
         ' not precede the leave's execution date or, when set, its validity date.
-        dt = objDbfunctions.FunQry("SELECT name_hokm,date_ejra,date_atabar FROM p_Ev_Ahkam_Moshakhasat where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "' and olaviat='" & olaviat - 1 & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and sh_hokm<>'" & Val(t5.Tag) & "'  and name_hokm in(SELECT anvan from p_Ev_Anvae_Hokm where vaziat like N'%مرخصی%' and vaziat <> N'برگشت از مرخصی' )", DataType.DataTable)
+        dt = objDbfunctions.FunQry("SELECT name_hokm,date_ejra,date_atabar FROM p_Ev_Ahkam_Moshakhasat where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "' and olaviat='" & olaviat - 1 & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and sh_hokm<>'" & Val(t5.Tag) & "'  and name_hokm in(SELECT anvan from p_Ev_Anvae_Hokm where vaziat like N'%مرخصی%' and vaziat <> N'برگشت از مرخصی'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   )", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             _sath = Trim(dt.Rows(0).Item(1).ToString)
             sath2 = Trim(dt.Rows(0).Item(2).ToString)
