@@ -71,6 +71,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
