@@ -215,11 +215,9 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
             If c4.Checked = True Then
                 t13.Focus()
             Else
-                ' A ToolStripButton is not a Control, so the BindingNavigator that holds it is
-                ' made the active control before the button is selected. Without that, keyboard
-                ' focus does not move into the toolbar.
-                Me.ActiveControl = BindingNavigator1
-                Me.ToolStripButton4.Select()
+                ' Same fallback: c5 keeps focus if t16 is disabled.
+                c5.Focus()
+                t16.Focus()
             End If
         End If
 
