@@ -268,12 +268,16 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
                 t15.Text = Trim(ta2.Rows(0)(16).ToString)
                 c5.Checked = ta2.Rows(0)("chek_takmili")
                 code_sazman_bimedana = Val(ta2.Rows(0)(17).ToString)
+                t16.Text = Trim(ta2.Rows(0)(18).ToString)
+                t17.Text = Trim(ta2.Rows(0)(19).ToString)
                 t18.Text = Trim(ta2.Rows(0)(20).ToString)
                 ' The stored mafiattakmili number is used directly as the list position, so Co1's
                 ' item order must match the stored codes. An empty value selects item 0.
                 Co1.SelectedIndex = (Val(ta2.Rows(0)("mafiattakmili").ToString))
                 c6.Checked = ta2.Rows(0)("chek_omr")
                 code_sazman_bimealborz = Val(ta2.Rows(0)(21).ToString)
+                t19.Text = Trim(ta2.Rows(0)(22).ToString)
+                t20.Text = Trim(ta2.Rows(0)(23).ToString)
                 t21.Text = Trim(ta2.Rows(0)(24).ToString)
                 Co2.SelectedIndex = (Val(ta2.Rows(0)("mafiatomr").ToString))
                 Dim ta4 As New DataTable
