@@ -51,6 +51,10 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
 
 
         dt = objDbfunctions.FunQry("SELECT date_sodor,code_estakhdam FROM p_Ev_Ahkam_Moshakhasat where sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count < 1 Then
+            Pmsgbox.ShowMessage(1, "حکم مورد نظر موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
 
         If MyRecord.in_Etelate_mahane(CInt(Val(dt.Rows(0)(1).ToString)), CInt(Val(Mid(Trim(dt.Rows(0)(0).ToString), 1, 4))), CInt(Val(Mid(Trim(dt.Rows(0)(0).ToString), 6, 2))), True, Trim(t1.Text)) Then
             Exit Sub
