@@ -230,7 +230,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
                 objDbfunctions.FunQry("delete from p_M_Mohasebe_Eydi where Id=" & Val(t0.Text) & "  ", ClsFunction.DataType.DataTable)
 
                 ' After deleting, the year is reloaded and the form returns to its initial state.
-                dt_tarikh_enteha = objDbfunctions.FunQry("SELECT SUBSTRING(shoro,1,4)   FROM p_sal_mali where code='" & set_data.id_salmali & "' ", ClsFunction.DataType.DataTable)
+                dt_tarikh_enteha = objDbfunctions.FunQry("SELECT SUBSTRING(shoro,1,4)   FROM p_sal_mali where  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code='" & set_data.id_salmali & "' ", ClsFunction.DataType.DataTable)
                 If dt_tarikh_enteha.Rows.Count > 0 Then
                     t3.Text = Trim(dt_tarikh_enteha.Rows(0).Item(0).ToString)
                 End If
