@@ -26,8 +26,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
         ' With no current batch there is nothing to step from.
         If Val(t0.Text) = 0 Then Exit Sub
         Dim rs As New DataTable
-        ' Next batch: takes the first row returned among higher Ids in the same year.
-        rs = objDbfunctions.FunQry("select Id ,mah_jari,code_estakhdam from p_M_Mohasebe_EydiSarbarg where id >'" & t0.Text.Replace("'", "''") & "' and  sal_jari ='" & t3.Text.Replace("'", "''") & "' ", ClsFunction.DataType.DataTable)
+        ' Next batch: ascending order makes the first row the nearest higher Id in the same year.
+        rs = objDbfunctions.FunQry("select Id ,mah_jari,code_estakhdam from p_M_Mohasebe_EydiSarbarg where id >'" & t0.Text.Replace("'", "''") & "' and  sal_jari ='" & t3.Text.Replace("'", "''") & "' ORDER BY Id ASC ", ClsFunction.DataType.DataTable)
         If rs.Rows.Count > 0 Then
             t0.Text = Val(rs.Rows(0).Item(0).ToString())
             t1.Text = Val(rs.Rows(0).Item(2).ToString())
@@ -183,10 +183,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Eide
                 bulkcopy.WriteToServer(dtt)
             End Using
 
-        End If
+            ' The batch is marked saved only when its rows were written.
+            objDbfunctions.FunQry(" update  p_M_Mohasebe_EydiSarbarg set Sabt='1'  where Id='" & t0.Text.Replace("'", "''") & "' ", ClsFunction.DataType.DataTable)
 
-        ' The batch is marked saved even when no grid row could be built and nothing was written.
-        objDbfunctions.FunQry(" update  p_M_Mohasebe_EydiSarbarg set Sabt='1'  where Id='" & t0.Text.Replace("'", "''") & "' ", ClsFunction.DataType.DataTable)
+        End If
 
         RRefresh()
 
