@@ -72,9 +72,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             name_deh = ""
         End If
         dt = objDbfunctions.FunQry("SELECT code_estakhdam FROM p_Ev_Etelaate_Mahane where code_estakhdam=" & Val(t1.Text) & " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val((c1.SelectedIndex)) + 1 & " and magdar>'0'  and code_a='" & set_data.code_a & "'  " & name_deh)
-        objDbfunctions.FunQry(" insert into        p_av_moarefi_taahodat  select N'مقرری  ماه اول - معافیت کارکنان' as  name_taahodat, noe_taahodat, code_t, code_m, code_k, code_g, code_sazeman, sabt, flag,1005 as olaviat,'taahodatMMa' as  parameter, 1005 as sort, code_t2, code_v1, code_v2, code_a, code_sh, code_b, code_da, code_dy, code_m1, code_m2,           code_m3 FROM            p_av_moarefi_taahodat WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما')  ")
-        objDbfunctions.FunQry(" insert into        p_av_taahodat_khososiat  select N'مقرری  ماه اول - معافیت کارکنان' as    name_taahodat, code_estekhdam, code_makhfi, sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, maliat, anbashtgar, entegal, estegrar, sabt, geyre_faal, sal_etabar, mah_etabar,    moavage_sale_jari, moavage_na_pazir, code_a, code_sh, code_b, code_da, code_dy FROM            p_av_taahodat_khososiat  WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما')  ")
-        objDbfunctions.FunQry(" insert into        p_taahodat_estekhdam_hesab  select N'مقرری  ماه اول - معافیت کارکنان' as   name_taahodat, code_estekhdam, code_t, code_m, code_k, code_g, code_t2, code_v1, code_v2, code_a, code_sh, code_b, code_da, code_dy, code_m1, code_m2, code_m3 FROM            p_taahodat_estekhdam_hesab  WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما')  ")
+        objDbfunctions.FunQry(" insert into        p_av_moarefi_taahodat  select N'مقرری  ماه اول - معافیت کارکنان' as  name_taahodat, noe_taahodat, code_t, code_m, code_k, code_g, code_sazeman, sabt, flag,1005 as olaviat,'taahodatMMa' as  parameter, 1005 as sort, code_t2, code_v1, code_v2, code_a, code_sh, code_b, code_da, code_dy, code_m1, code_m2,           code_m3 FROM            p_av_moarefi_taahodat WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما') and not exists (select 1 from p_av_moarefi_taahodat as x where x.name_taahodat = N'مقرری  ماه اول - معافیت کارکنان' and x.code_a = p_av_moarefi_taahodat.code_a and x.code_sh = p_av_moarefi_taahodat.code_sh and x.code_b = p_av_moarefi_taahodat.code_b and x.code_da = p_av_moarefi_taahodat.code_da and x.code_dy = p_av_moarefi_taahodat.code_dy)  ")
+        objDbfunctions.FunQry(" insert into        p_av_taahodat_khososiat  select N'مقرری  ماه اول - معافیت کارکنان' as    name_taahodat, code_estekhdam, code_makhfi, sale_sodor, mahe_sodor, sale_ejra, mahe_ejra, mabnaye_mohasebe, maliat, anbashtgar, entegal, estegrar, sabt, geyre_faal, sal_etabar, mah_etabar,    moavage_sale_jari, moavage_na_pazir, code_a, code_sh, code_b, code_da, code_dy FROM            p_av_taahodat_khososiat  WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما') and not exists (select 1 from p_av_taahodat_khososiat as x where x.name_taahodat = N'مقرری  ماه اول - معافیت کارکنان' and x.code_estekhdam = p_av_taahodat_khososiat.code_estekhdam and x.code_a = p_av_taahodat_khososiat.code_a and x.code_sh = p_av_taahodat_khososiat.code_sh and x.code_b = p_av_taahodat_khososiat.code_b and x.code_da = p_av_taahodat_khososiat.code_da and x.code_dy = p_av_taahodat_khososiat.code_dy)  ")
+        objDbfunctions.FunQry(" insert into        p_taahodat_estekhdam_hesab  select N'مقرری  ماه اول - معافیت کارکنان' as   name_taahodat, code_estekhdam, code_t, code_m, code_k, code_g, code_t2, code_v1, code_v2, code_a, code_sh, code_b, code_da, code_dy, code_m1, code_m2, code_m3 FROM            p_taahodat_estekhdam_hesab  WHERE        (name_taahodat = N'بیمه بازنشستگی سهم کار فرما') and not exists (select 1 from p_taahodat_estekhdam_hesab as x where x.name_taahodat = N'مقرری  ماه اول - معافیت کارکنان' and x.code_estekhdam = p_taahodat_estekhdam_hesab.code_estekhdam and x.code_a = p_taahodat_estekhdam_hesab.code_a and x.code_sh = p_taahodat_estekhdam_hesab.code_sh and x.code_b = p_taahodat_estekhdam_hesab.code_b and x.code_da = p_taahodat_estekhdam_hesab.code_da and x.code_dy = p_taahodat_estekhdam_hesab.code_dy)  ")
 
         Dim dt_mohasebe As New DataTable
 
@@ -241,6 +241,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                     Try
                         G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), code_p)
                     Catch ex As Exception
+                        ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                        Continue For
 
                     End Try
 
@@ -249,6 +251,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                         G_Frm_M_gozaresh_Hogog_M0A.olaviat_hokm = DataGridView1.Rows(i).Cells(1).Value.ToString
                         G_Frm_M_gozaresh_Hogog_M0A.frm_lode(code_p, DataGridView1.Rows(i).Cells(10).Value.ToString, Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), DataGridView1.Rows(i).Cells(1).Value.ToString)
                     Catch ex As Exception
+                        ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                        Continue For
 
                     End Try
                     If G_Frm_M_gozaresh_Hogog_M0A.test_koli_abartat_sharti <> "" Then
@@ -340,12 +344,15 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 End Try
             End If
         Next
+        If code_p_ha <> "" Then
+            ShowMessage(1, "خالص پرداختی پرسنل " & code_p_ha & " منفی می باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+        End If
         Try
-            objDbfunctions.FunQry(" update p_Ev_Etelaate_Mahane set  sabt='1',flag='0',MohasebeMoavage='" & CheckBox1.Checked & "' where code_estakhdam=" & Val(t1.Text) & " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & "" & code_p_grid)
+            If Not objDbfunctions.funNonQry(" update p_Ev_Etelaate_Mahane set  sabt='1',flag='0',MohasebeMoavage='" & CheckBox1.Checked & "' where code_estakhdam=" & Val(t1.Text) & " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & "" & code_p_grid) Then Throw New Exception(objDbfunctions.strerr)
 
             set_sabt()
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         End Try
         Try
             set_data.code_a = code_a
