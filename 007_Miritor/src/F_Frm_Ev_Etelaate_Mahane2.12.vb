@@ -78,7 +78,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                             Try
                                 G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), code_p)
                             Catch ex As Exception
-
+                                Throw
                             End Try
 
                             G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(code_p), Trim(t7.Text), Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), olaviat)
@@ -96,7 +96,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 Next
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
