@@ -83,7 +83,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         Or Val(t3.Text) > Val(DateH.Substring(0, 4)) Then
             CheckBox1.Visible = True
         Else
-            CheckBox1.Visible = True
+            CheckBox1.Visible = False
         End If
     End Sub
     Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
