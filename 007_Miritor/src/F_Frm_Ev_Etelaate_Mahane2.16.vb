@@ -5,8 +5,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
     ''' <summary>
     ''' Saves grid cell (i, j) as one monthly record for the row's person, year t3 and month c1. The
     ''' cell is normalised, capped by the person's rules, and cleared calculations are removed when
-    ''' column 11 is set. Any exception is swallowed, so a failed step silently skips everything
-    ''' after it, including the save.
+    ''' column 11 is set. Any exception is shown to the user, and everything after the failed
+    ''' step, including the save, is skipped.
     ''' </summary>
     Friend Sub sabt2(ByVal i As Integer, ByVal j As Integer)
         Try
@@ -15,10 +15,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             If IsNumeric(DataGridView1.Rows(i).Cells(j).Value) = False Then
                 DataGridView1.Rows(i).Cells(j).Value = ""
             Else
-                ' Val stops at the first character it cannot read, so text that IsNumeric accepts,
-                ' such as "1,000", is stored as 1. A non-numeric cell becomes "" and is later
+                ' CDbl reads the text with the same culture rules that IsNumeric accepted, so
+                ' "1,000" is stored as 1000. A non-numeric cell becomes "" and is later
                 ' saved as magdar 0.
-                DataGridView1.Rows(i).Cells(j).Value = Val(DataGridView1.Rows(i).Cells(j).Value.ToString)
+                DataGridView1.Rows(i).Cells(j).Value = CDbl(DataGridView1.Rows(i).Cells(j).Value)
             End If
 
             insel = 1
@@ -312,16 +312,17 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
             cmd.Parameters.AddWithValue("@sh_hokm", Val(DataGridView1.Rows(i).Cells(2).Value.ToString))
             cmd.Parameters.AddWithValue("@code_makhfi", CType(Trim(DataGridView1.Columns(j).ToolTipText), String))
-            ' A failed insert or update is ignored. db_show and edit_mode are still set
-            ' afterwards.
+            ' A failed insert or update is passed to the outer handler, so db_show and
+            ' edit_mode are not set.
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Throw
             End Try
             db_show = False
             edit_mode = True
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
