@@ -271,7 +271,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
 
 
                     If Trim(DT5.DefaultView(jj).Item(9).ToString) = "کارکرد عادی" Then
-                        DataGridView1.Columns("k" & 7).ToolTipText = Val(DT5.DefaultView(jj)("code_makhfi").ToString)
+                        DataGridView1.Columns("k" & 8).ToolTipText = Val(DT5.DefaultView(jj)("code_makhfi").ToString)
 
                     End If
                     ' Rows named "کارکرد عادی" get no new column here, because k8 already stands
