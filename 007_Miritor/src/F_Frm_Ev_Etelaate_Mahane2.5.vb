@@ -57,7 +57,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             ' This default is kept when the calendar gives no saat and dagige.
             Dim kol_saat_kari As Decimal = 733 / 100
             dt_saat = New DataTable
-            dt_saat = FillTable(" SELECT saat,dagige from p_tagvim_datagrid   where code_estekhdam = '" & Val(t1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and mah ='" & Val(c1.SelectedIndex + 1).ToString & "'   and salmali in (select code from p_sal_mali where  shoro<=@p0 and  payan<=@p1 )   ", Trim(t3.Text) & "/01/01", Trim(t3.Text) & "/12/30")
+            dt_saat = FillTable(" SELECT saat,dagige from p_tagvim_datagrid   where code_estekhdam = '" & Val(t1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    and mah ='" & Val(c1.SelectedIndex + 1).ToString & "'   and salmali in (select code from p_sal_mali where  shoro>=@p0 and  payan<=@p1 )   ", Trim(t3.Text) & "/01/01", Trim(t3.Text) & "/12/30")
             ' kol_saat_kari is saat plus dagige / 60, rounded to 2 decimals. For example, saat 7
             ' and dagige 20 give 7.33. With no calendar row the default above is kept. This value
             ' is the divisor in the working-day formulas below.
@@ -373,7 +373,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                                     sum_jari = Val(dt_naghs.Rows(0)(0).ToString)
 
                                     DataGridView1.Rows(x).Cells(y).Value = sum_jari
-                                    FillTable(" update   p_Ev_Etelaate_Mahane set  magdar='" & sum_jari & "'  where name=N'علی الحساب' and code_p=@p0 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and sal_jari='" & Val(t3.Text) & "' and  mah_jari ='" & Val(c1.SelectedIndex + 1).ToString & "'", Trim(DataGridView1.Rows(x).Cells(9).Value.ToString))
+                                    If Val(FillTable(" update   p_Ev_Etelaate_Mahane set  magdar='" & sum_jari & "'  where name=N'علی الحساب' and code_p=@p0 and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and sal_jari='" & Val(t3.Text) & "' and  mah_jari ='" & Val(c1.SelectedIndex + 1).ToString & "'; select @@ROWCOUNT", Trim(DataGridView1.Rows(x).Cells(9).Value.ToString)).Rows(0)(0).ToString) = 0 Then
                                     ' This insert writes straight to the database, apart from the
                                     ' bulk copy at the end. Advance rows are therefore stored even
                                     ' when dt_p_hoghogi ends up empty and no bulk copy runs.
@@ -410,7 +410,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                                     Try
                                         cmd.ExecuteNonQuery()
                                     Catch exp As Exception
+                                        Pmsgbox.ShowMessage(1, exp.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                     End Try
+                                    End If
                                 End If
                             End If
                         Next
@@ -429,6 +431,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                     Try
                         bk1.WriteToServer(dt_p_hoghogi)
                     Catch exp1 As Exception
+                        Pmsgbox.ShowMessage(1, exp1.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
                     End Try
                 End Using
