@@ -125,7 +125,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 ts = dts.Rows(0)(0).ToString.Trim
             End If
             If set_data.code_a.Trim <> "19" Then
-                objDbfunctions.FunQry("update  p_avmazaya_mohasebat set  ebarat_mohasabati=N'~(~(~Mazaya1~+~ Mazaya2~+~ Mazaya5~+~ Mazaya4~+~Mazaya3~+~" & ts & "~)~/~(~3~0~*~7~.~3~3~)~)~*~1~.~4~*~ karkard3',tarjome_ebarat_mohasabati=N'~(~(~حقوق مبنا~بعلاوه~حقوق پایه~بعلاوه~فوق العاده شغل~بعلاوه~مزایای سرپرستی~بعلاوه~افزایش سنواتی~بعلاوه~فوق العاده مدرک تحصیلی~)~تقسیم بر~(~3~0~ضربدر~7~.~3~3~)~)~ضربدر~1~.~4~ضربدر~کارکرد اضافه کاری'  where name_mazaya=N'اضافه کاری' ", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry("update  p_avmazaya_mohasebat set  ebarat_mohasabati=N'~(~(~Mazaya1~+~ Mazaya2~+~ Mazaya5~+~ Mazaya4~+~Mazaya3~+~" & ts & "~)~/~(~3~0~*~7~.~3~3~)~)~*~1~.~4~*~ karkard3',tarjome_ebarat_mohasabati=N'~(~(~حقوق مبنا~بعلاوه~حقوق پایه~بعلاوه~فوق العاده شغل~بعلاوه~مزایای سرپرستی~بعلاوه~افزایش سنواتی~بعلاوه~فوق العاده مدرک تحصیلی~)~تقسیم بر~(~3~0~ضربدر~7~.~3~3~)~)~ضربدر~1~.~4~ضربدر~کارکرد اضافه کاری'  where name_mazaya=N'اضافه کاری'  and  code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
             End If
             Dim ekDte As String = "karkard12"
             dts = objDbfunctions.FunQry("select top(1) parameter from p_av_karkard where  name_karkard=N'کارکرد عیدی و پاداش'    and  code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
@@ -140,8 +140,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 ekDtemovgt = dts.Rows(0)(0).ToString.Trim
             End If
             objDbfunctions.FunQry(" update  p_avmazaya_mohasebat set ebarat_mohasabati=N'~(~(~Mazaya1~+~ Mazaya2~+~ Mazaya4~+~ Mazaya5~+~ " & ts & "~)~*~2~*~ " & ekDte & "~)~/~3~6~5',tarjome_ebarat_mohasabati=N'~(~(~حقوق مبنا~بعلاوه~حقوق پایه~بعلاوه~مزایای سرپرستی~بعلاوه~فوق العاده شغل~بعلاوه~فوق العاده مدرک تحصیلی~)~ضربدر~2~ضربدر~کارکرد عیدی و پاداش~)~تقسیم بر~3~6~5' where  name_mazaya=N'عیدی و پاداش'   and  code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
-            If set_data.code_a <> "26" Then
-                objDbfunctions.FunQry(" update  p_avmazaya_mohasebat set ebarat_mohasabati=N'~(~(~Mazaya8~+~Mazaya6~+~Mazaya7~+~Mazaya1~+~ Mazaya2~+~ Mazaya4~+~ Mazaya5~+~ " & ts & "~)~*~ " & ekDtemovgt & "~)~/~3~6~5',tarjome_ebarat_mohasabati=N'~(~(~حقوق مبنا~بعلاوه~حقوق پایه~بعلاوه~کمک هزینه مسکن~بعلاوه~کمک هزینه عائله مندی~بعلاوه~کمک هزینه خوار وبار~بعلاوه~مزایای سرپرستی~بعلاوه~فوق العاده شغل~بعلاوه~فوق العاده مدرک تحصیلی~)~ضربدر~کارکرد پایان کار~)~تقسیم بر~3~6~5' where  name_mazaya=N'پایان کار'   ", ClsFunction.DataType.DataTable)
+            If set_data.code_a <> "26" AndAlso ekDtemovgt <> "" Then
+                objDbfunctions.FunQry(" update  p_avmazaya_mohasebat set ebarat_mohasabati=N'~(~(~Mazaya8~+~Mazaya6~+~Mazaya7~+~Mazaya1~+~ Mazaya2~+~ Mazaya4~+~ Mazaya5~+~ " & ts & "~)~*~ " & ekDtemovgt & "~)~/~3~6~5',tarjome_ebarat_mohasabati=N'~(~(~حقوق مبنا~بعلاوه~حقوق پایه~بعلاوه~کمک هزینه مسکن~بعلاوه~کمک هزینه عائله مندی~بعلاوه~کمک هزینه خوار وبار~بعلاوه~مزایای سرپرستی~بعلاوه~فوق العاده شغل~بعلاوه~فوق العاده مدرک تحصیلی~)~ضربدر~کارکرد پایان کار~)~تقسیم بر~3~6~5' where  name_mazaya=N'پایان کار'   and  code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
             End If
 
@@ -192,6 +192,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             If dts_hdyr.Rows.Count > 0 Then
 
                 For h As Integer = 0 To dts_hdyr.Rows.Count - 1
+                    Dim dtChk As DataTable = objDbfunctions.FunQry("  select  code_a   from  p_av_karkard_khososiat where name_karkard=N'کارکرد عیدی و پاداش'  and  code_dy='" & dts_hdyr.Rows(h)(4).ToString.Trim & "'  ", ClsFunction.DataType.DataTable)
+                    If dtChk.Rows.Count > 0 Then Continue For
                     Try
 
                         objDbfunctions.FunQry("   INSERT [dbo].[p_av_karkard] ([name_karkard], [olaviat], [sabt], [flag], [parameter], [SysChekad], [code_a], [code_sh], [code_b], [code_da], [code_dy]) VALUES (N'کارکرد عیدی و پاداش', 12, 1, 0, N'karkard12', 1, N'" & dts_hdyr.Rows(h)(0).ToString.Trim & "', N'" & dts_hdyr.Rows(h)(1).ToString.Trim & "', N'" & dts_hdyr.Rows(h)(2).ToString.Trim & "', N'" & dts_hdyr.Rows(h)(3).ToString.Trim & "', N'" & dts_hdyr.Rows(h)(4).ToString.Trim & "')", ClsFunction.DataType.DataTable)
