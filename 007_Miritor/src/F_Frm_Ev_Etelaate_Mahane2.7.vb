@@ -177,7 +177,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
         If Val(t3.Text) = Val(DateH.Substring(0, 4)) And c1.SelectedIndex + 1 >= Val(DateH.Substring(5, 2)) Or Val(t3.Text) > Val(DateH.Substring(0, 4)) Then
             CheckBox1.Visible = True
         Else
-            CheckBox1.Visible = True
+            CheckBox1.Visible = False
         End If
     End Sub
 
