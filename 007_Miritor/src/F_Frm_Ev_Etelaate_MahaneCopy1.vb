@@ -10,8 +10,8 @@ Public Class F_Frm_Ev_Etelaate_MahaneCopy1
         dt1 = New DataTable
         Try
 
-            ' Rows start at index 1, so grid row 0 is never copied. The upper bound, Count - 1, is
-            ' the last index, so the last row is included.
+            ' Rows start at index 1, so grid row 0, the hidden row of item ids, is never copied.
+            ' The upper bound, Count - 1, is the last index, so the last row is included.
             For i = 1 To F_Frm_Ev_Etelaate_Mahane2.DataGridView1.Rows.Count - 1
                 Dim dt As New DataTable
                 Dim cmdSel As New SqlCommand
@@ -146,14 +146,14 @@ Public Class F_Frm_Ev_Etelaate_MahaneCopy1
 
                         .Parameters.AddWithValue("@code_makhfi", Trim(F_Frm_Ev_Etelaate_Mahane2.DataGridView1.Columns(F_Frm_Ev_Etelaate_Mahane2.DataGridView1.CurrentCell.ColumnIndex).ToolTipText))
 
-                        ' A failing insert or update is swallowed here, so that employee is
-                        ' skipped and the loop goes on.
+                        ' A failing insert or update is passed on to the outer handler, which
+                        ' stops the loop and reports the error.
                         Try
 
                             cmd1.ExecuteNonQuery()
 
                         Catch ex As Exception
-
+                            Throw
                         End Try
 
                     End With
@@ -162,7 +162,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneCopy1
             Next
         Catch ex As Exception
 
-            ' Any other error stops the loop. Rows already written stay written, since nothing
+            ' Any error stops the loop. Rows already written stay written, since nothing
             ' runs in a transaction, and the main grid is not reloaded.
             pmsgbox.ShowMessage(1, "کپی انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
