@@ -2,6 +2,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
 
     Private Sub ButtonX3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX3.Click
 
+        Dim zk As zkemkeeper.CZKEM = Nothing
         Try
 
             Dim vip As String = ""
@@ -9,7 +10,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
             vip = ""
             vport = ""
 
-            Dim zk As zkemkeeper.CZKEM = New zkemkeeper.CZKEMClass
+            zk = New zkemkeeper.CZKEMClass
             vip = "203.0.113.10"
 
             vport = "4370"
@@ -39,7 +40,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
 
             Dim dtablemon As New DataTable
             dtablemon.Columns.Add("IndRegID")
-            dtablemon.Columns.Add("DateTimeRecord")
+            dtablemon.Columns.Add("DateTimeRecord", GetType(DateTime))
             dtablemon.Columns.Add("DateTimeRecordA")
 
             Dim strdatetime As String
@@ -61,7 +62,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
             ' DateTimeRecordA.
             dtablemon.DefaultView.RowFilter = " DateTimeRecordA>='" & t1.Text & "' and  DateTimeRecordA<='" & t2.Text & "'   "
             ' The pairing loop relies on each employee's punches being consecutive and in time
-            ' order. The columns are untyped, so this sort compares text.
+            ' order. The time column is typed, so this sort compares times.
             dtablemon.DefaultView.Sort = "IndRegID ASC, DateTimeRecord ASC"
             Me.DataGridView2.AutoGenerateColumns = True
             Me.DataGridView2.DataSource = dtablemon.DefaultView
@@ -108,6 +109,10 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
                             st = ""
                         Else
                             st = dtablemon.DefaultView.Item(k).Item(2).ToString.Trim
+                        End If
+
+                        If k = dtablemon.DefaultView.Count - 1 Then
+                            dtable.Rows.Add(ind, dur, dur / 440)
                         End If
 
                     End If
@@ -169,6 +174,8 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
         Catch ex As Exception
             ' Rows already written to the payroll grid before an error stay written.
             MessageBox.Show(ex.Message)
+        Finally
+            If zk IsNot Nothing Then zk.Disconnect()
         End Try
 
     End Sub
@@ -182,8 +189,8 @@ Public Class F_Frm_Ev_Etelaate_MahaneKarkard
             t2.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/0" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/31"
         End If
         If F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1 > 6 And F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1 < 10 Then
-            t1.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/01"
-            t2.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/30"
+            t1.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/0" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/01"
+            t2.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/0" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/30"
         End If
         If F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1 > 9 And F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1 < 12 Then
             t1.Text = Trim(F_Frm_Ev_Etelaate_Mahane2.t3.Text) & "/" & Trim(F_Frm_Ev_Etelaate_Mahane2.c1.SelectedIndex + 1).ToString & "/01"

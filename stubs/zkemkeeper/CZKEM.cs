@@ -9,6 +9,7 @@ namespace zkemkeeper
         bool ReadAllGLogData(int dwMachineNumber);
         bool SSR_GetGeneralLogData(int dwMachineNumber, out string dwEnrollNumber, out int dwVerifyMode, out int dwInOutMode,
             out int dwYear, out int dwMonth, out int dwDay, out int dwHour, out int dwMinute, out int dwSecond, ref int dwWorkCode);
+        void Disconnect();
     }
 
     public class CZKEMClass : CZKEM
@@ -35,6 +36,12 @@ namespace zkemkeeper
             dwEnrollNumber = "";
             dwVerifyMode = dwInOutMode = dwYear = dwMonth = dwDay = dwHour = dwMinute = dwSecond = 0;
             return false;
+        }
+
+        /// <summary>Ends the session with the clock; there is none to end.</summary>
+        public void Disconnect()
+        {
+            connected = false;
         }
     }
 }
