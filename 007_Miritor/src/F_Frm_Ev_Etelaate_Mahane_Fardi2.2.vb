@@ -118,7 +118,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
                     If d4.Rows.Count > 0 Then
                         sum_alalhasab_past_jozee_hal = Val(d4.Rows(0)(0).ToString)
                         magdar_alalhasab = Val(d4.Rows(0)(0).ToString)
-                        d4 = objDbfunctions.FunQry("select magdar from p_Ev_Etelaate_Mahane where name=N'علی الحساب' and code_p=N'" & Replace(Trim(t6.Text), "'", "''") & "' and sal_jari='" & Val(t3.Text) & "' and  mah_jari ='" & Val(c1.SelectedIndex + 1).ToString & "'", ClsFunction.DataType.DataTable)
+                        d4 = objDbfunctions.FunQry("select magdar from p_Ev_Etelaate_Mahane where name=N'علی الحساب' and code_p=N'" & Replace(Trim(t6.Text), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and sal_jari='" & Val(t3.Text) & "' and  mah_jari ='" & Val(c1.SelectedIndex + 1).ToString & "'", ClsFunction.DataType.DataTable)
                         If d4.Rows.Count > 0 Then
                             If Val(d4.Rows(0)(0).ToString) = 0 Then
                                 objDbfunctions.FunQry(" delete from p_Ev_Etelaate_Mahane where name=N'علی الحساب' and code_p='" & Replace(Trim(t6.Text), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and sal_jari='" & Val(t3.Text) & "' and  mah_jari ='" & Val(c1.SelectedIndex + 1).ToString & "'", ClsFunction.DataType.DataTable)
