@@ -4,11 +4,11 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
     ''' <summary>
     ''' Refills columns 3 and 4 from stored magdar and moavage. Rows are matched on the first
     ''' character of column 0 and the trimmed name in column 2. The loop runs only when the grid has
-    ''' more than two rows.
+    ''' rows.
     ''' </summary>
     Public Sub load_data()
-        If DataGridView1.Rows.Count > 2 Then
-            For i As Integer = 1 To DataGridView1.Rows.Count - 1
+        If DataGridView1.Rows.Count > 0 Then
+            For i As Integer = 0 To DataGridView1.Rows.Count - 1
                 Dim dt As New DataTable
                 Try
                     dt = objDbfunctions.FunQry(" SELECT magdar,moavage from p_Ev_Etelaate_Mahane where " & _
@@ -94,13 +94,14 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
 
 
     Private Sub F_Frm_Ev_Etelaate_Mahane_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' t6 is cleared even when the close is cancelled below.
-        t6.Clear()
         ' A disabled t1 means a record is being entered and is not yet saved, so closing is
         ' refused.
         If t1.Enabled = False Then
             PMsgBox.ShowMessage(1, "اطلاعات فوق ثبت نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
             e.Cancel = True
+        Else
+            ' t6 is cleared only when the close goes ahead.
+            t6.Clear()
         End If
     End Sub
 
