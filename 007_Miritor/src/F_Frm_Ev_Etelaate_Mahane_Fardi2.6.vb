@@ -95,9 +95,13 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
                             Try
                                 sqlCmd.ExecuteNonQuery()
                             Catch ex As Exception
+                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                                Exit Sub
                             End Try
                         End If
                     Catch ex As Exception
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+                        Exit Sub
                     End Try
                 End If
             Next
@@ -161,11 +165,15 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         Try
             G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), Trim(t6.Text))
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+            Exit Sub
         End Try
         Try
             G_Frm_M_gozaresh_Hogog_M0A.olaviat_hokm = olaviat
             G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(t6.Text), Trim(t7.Text), Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), olaviat)
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
+            Exit Sub
         End Try
 
         If Not G_Frm_M_gozaresh_Hogog_M0A.test_koli_abartat_sharti = "" Then
