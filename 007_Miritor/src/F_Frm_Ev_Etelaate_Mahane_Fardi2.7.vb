@@ -180,7 +180,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         If t1.Enabled = False Then
             Exit Sub
         End If
-        t1.Enabled = True
+        t1.Enabled = False
         ' Year and month are frozen because they are part of the lock key written above.
         t3.Enabled = False
         t6.Enabled = True
