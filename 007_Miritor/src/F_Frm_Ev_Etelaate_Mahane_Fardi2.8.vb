@@ -128,9 +128,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
     Private Sub t3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t3.TextChanged
         t6.Clear()
         t7.Clear()
-        ' test_tagvim runs only once the value is above 9999. When it returns False the grid is
+        ' test_tagvim runs only once the value has four digits. When it returns False the grid is
         ' not reloaded.
-        If Val(t3.Text) > 9999 Then
+        If Val(t3.Text) > 999 Then
             If Not test_tagvim() Then
                 Exit Sub
             End If
