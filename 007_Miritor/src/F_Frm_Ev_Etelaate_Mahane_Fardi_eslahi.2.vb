@@ -14,7 +14,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             Case Is < 7
                 tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "31")
             Case 12 'esfand
-                tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "29")
+                tarikh_payan_mah = DateFunction.date_rooz(Trim(sal.ToString), Trim(mah.ToString), "")
             Case Else
                 tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "30")
 
@@ -32,6 +32,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             t7.Text = Trim(dt_p.Rows(0)(1).ToString)
             olaviat = Val(dt_p.Rows(0)(2).ToString)
         Else
+            t6.Text = ""
+            t7.Text = ""
+            olaviat = 0
         End If
 
     End Function
@@ -48,7 +51,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             Case Is < 7
                 tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "31")
             Case 12 'esfand
-                tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "29")
+                tarikh_payan_mah = DateFunction.date_rooz(Trim(sal.ToString), Trim(mah.ToString), "")
             Case Else
                 tarikh_payan_mah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "30")
 
@@ -89,9 +92,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
 
         If (c1.SelectedIndex + 1) = 12 Then
             aval_mah = Trim(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString & "/" & "01"
-            akhar_mah = Trim(t3.Text) & "/" & Trim((c1.SelectedIndex + 1)).ToString & "/" & "29"
+            akhar_mah = DateFunction.date_rooz(Trim(t3.Text), Trim((c1.SelectedIndex + 1)).ToString, "")
 
-            count_mah = 29
+            count_mah = Val(Strings.Right(akhar_mah, 2))
         End If
     End Sub
 End Class
