@@ -115,7 +115,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             For x As Integer = 0 To dv_kosorat.DefaultView.Count - 1
                 ' Only advance rows get a computed amount. Every other deduction starts at 0 in
                 ' column 3.
-                Dim magdar_kosorat As Integer = 0
+                Dim magdar_kosorat As Long = 0
                 ' mande alalhsab 
                 If Trim(dv_kosorat.DefaultView.Item(x).Item(11).ToString) = "علی الحساب" Then
                     Dim dt_alalhsab As DataTable
@@ -196,10 +196,12 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
     Sub load_data()
 
         '**************************
-        If Me.DataGridView1.Rows.Count > 2 Then
-            ' Rows 0 and 1 never take saved values. When the work section is shown, these are the
-            ' day count and holiday rows, which stay as computed.
-            For x As Integer = 2 To Me.DataGridView1.Rows.Count - 1
+        If Me.DataGridView1.Rows.Count > 0 Then
+            ' When the work section is shown, rows 0 and 1 are the day count and holiday rows,
+            ' which never take saved values and stay as computed.
+            Dim aval_radif As Integer = 0
+            If "کارکرد".Equals(Me.DataGridView1.Rows(0).Cells(1).Value) Then aval_radif = 2
+            For x As Integer = aval_radif To Me.DataGridView1.Rows.Count - 1
                 Dim dt014 As DataTable = New DataTable
                 Try
                     ' A saved row matches only when both the row key (column 0) and the item name
