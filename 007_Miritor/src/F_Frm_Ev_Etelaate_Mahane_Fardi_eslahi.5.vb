@@ -40,9 +40,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             e.Handled = True
             c1.Focus()
         End If
-        ' e.Handled is not set here, so the key still reaches c2 after focus moves to
+        ' e.Handled is set here, so the key does not reach c2 after focus moves to
         ' TextboxX_fensaroAll1.
         If e.KeyCode = 13 Or e.KeyCode = 37 Then
+            e.Handled = True
             Me.TextboxX_fensaroAll1.Focus()
         End If
     End Sub
@@ -161,17 +162,18 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
                             cmd.Parameters.AddWithValue("@sal_moaser", Val(TextboxX_fensaroAll1.Text))
                             cmd.Parameters.AddWithValue("@mah_moaser", Val(Combobox_fensaro1.SelectedIndex) + 1)
                             Try
-                                ' A failed insert is ignored, and the loop continues with the next
-                                ' row.
+                                ' A failed insert is passed on, and the save stops before
+                                ' anything is registered.
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
-
+                                Throw
                             End Try
 
                         End If
 
                     Catch ex As Exception
-
+                        Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                        Exit Sub
                     End Try
                 End If
 
@@ -217,12 +219,13 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
         End If
         Try
-            ' Registers every row of this person and month at once. A failure is swallowed, and
-            ' the form still refreshes.
-            objDbfunctions.FunQry("update p_Ev_Etelaate_Mahane set  sabt='1',flag='0' where code_estakhdam=" & Val(t1.Text) & " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " and code_p='" & Replace(Trim(t6.Text), "'", "''") & "'", ClsFunction.DataType.DataTable)
+            ' Registers every row of this person and month at once. A failure is reported, and
+            ' the form does not move on.
+            If Not objDbfunctions.funNonQry("update p_Ev_Etelaate_Mahane set  sabt='1',flag='0' where code_estakhdam=" & Val(t1.Text) & " and sal_jari=" & Val(t3.Text) & " and mah_jari=" & Val(c1.SelectedIndex) + 1 & " and code_p='" & Replace(Trim(t6.Text), "'", "''") & "'") Then Throw New Exception(objDbfunctions.strerr)
 
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
 
         ' With a personnel code, s_code_p limits to later codes in ascending order. Without one,
