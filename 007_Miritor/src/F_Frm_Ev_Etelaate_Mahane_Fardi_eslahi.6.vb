@@ -45,8 +45,12 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق اصلاح شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
         dt = objDbfunctions.FunQry("SELECT code_estakhdam FROM p_Ev_Etelaate_Mahane " & _
-                                      "where code_estakhdam=" & Val(t1.Text) & " and " & _
+                                      "where code_estakhdam=" & Val(t1.Text) & " and code_p='" & Replace(Trim(t6.Text), "'", "''") & "' and " & _
                                       "((sal_jari=" & Val(t3.Text) & " and mah_jari>" & Val(c1.SelectedIndex) + 1 & ") or sal_jari>" & Val(t3.Text) & " )  ", ClsFunction.DataType.DataTable)
+        If dt.Rows.Count > 0 Then
+            Pmsgbox.ShowMessage(1, "اطلاعات ماه های بعد ثبت شده است و امکان اصلاح وجود ندارد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
 
         ' The lock is checked again after the Yes/No dialog because another user may have opened
         ' the same record while the question was on screen.
@@ -250,9 +254,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
             End If
         End If
 
-        ' test_tagvim is called only for a year value above 9999, and grid refresh stops when it
-        ' returns False.
-        If Val(t3.Text) > 9999 Then
+        ' test_tagvim is called once the year value has four digits, and grid refresh stops when
+        ' it returns False.
+        If Val(t3.Text) > 999 Then
             If test_tagvim() = False Then
                 Exit Sub
             End If
