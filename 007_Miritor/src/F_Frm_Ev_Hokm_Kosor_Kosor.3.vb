@@ -65,10 +65,12 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
                     command.ExecuteNonQuery()
                     DataGridView1.CurrentRow.Cells(3).Value = olaviat
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا")
                 End Try
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا")
         End Try
         ' This is a separate Try so the total is refreshed even when the save above failed.
         Try
@@ -141,10 +143,12 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
 
 
                 Catch ex As Exception
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا")
                 End Try
             End If
 
         Catch ex As Exception
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا")
         End Try
         Try
             Dim sumCommand As New SqlClient.SqlCommand
@@ -186,9 +190,9 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
         ' Items are fetched for this employee. date_sodor is read by position: 1234/56/78 sends
         ' 1234 and 56.
         t = objDbfunctions.Exec_SP(3, "kosorat_motabar_Hokm_Kosor_test", "@sal_rooz", Val(Mid(date_sodor, 1, 4)), "@mah_rooz", Val(Mid(date_sodor, 6, 2)), "@code_personel", Trim(t1.Text), "", "")
-        ' Column 0 text is used as a LIKE pattern. The entry is valid only when some item row
+        ' Column 0 text is matched literally with LIKE. The entry is valid only when some item row
         ' matches every condition here.
-        t.DefaultView.RowFilter = " code_estekhdam='" & code_estakhdam & "' and noe_kosorat='حکمی' and name_kosorat  like '" & Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'     "
+        t.DefaultView.RowFilter = " code_estekhdam='" & code_estakhdam & "' and noe_kosorat='حکمی' and name_kosorat  like '" & escape_like(Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString)) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'     "
         ' On no match the edited cell is reset and nothing is saved. The amount goes to 0 and any
         ' other column goes to empty.
         If t.DefaultView.Count < 1 Then
@@ -290,7 +294,7 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
         End If
         Dim t As New DataTable
         t = objDbfunctions.Exec_SP(3, "taahodat_motabar_Hokm_Kosor_test", "@sal_rooz", Val(Mid(date_sodor, 1, 4)), "@mah_rooz", Val(Mid(date_sodor, 6, 2)), "@code_personel", Trim(t1.Text), "", "")
-        t.DefaultView.RowFilter = " code_estekhdam='" & code_estakhdam & "' and noe_taahodat='حکمی' and name_taahodat  like '" & Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'     "
+        t.DefaultView.RowFilter = " code_estekhdam='" & code_estakhdam & "' and noe_taahodat='حکمی' and name_taahodat  like '" & escape_like(Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'     "
         If t.DefaultView.Count < 1 Then
             Pmsgbox.ShowMessage(1, "تعهدات فوق نامعتبر می باشد", "خطا")
             i = DataGridView2.CurrentCell.RowIndex
@@ -388,5 +392,23 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
 
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Quotes text for a literal match in a RowFilter LIKE clause.
+    ''' </summary>
+    Private Function escape_like(ByVal matn As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In matn
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
 
 End Class
