@@ -55,26 +55,26 @@ Partial Public Class F_Frm_Ev_Hokm_Kosor_Kosor
     Private Sub F_Frm_Ev_Hokm_Kosor_Kosor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
         If e.KeyCode = Keys.F4 Then
-            If (BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.SelectedCells.Count = 1) Then
+            If (BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.ContainsFocus) Then
                 sabt1()
             End If
-            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.SelectedCells.Count = 1) Then
+            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.ContainsFocus) Then
                 sabt2()
             End If
         End If
 
         If e.KeyCode = Keys.F8 Then
-            If BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.SelectedCells.Count = 1 Then
+            If BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.ContainsFocus Then
                 edite1()
             End If
-            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.SelectedCells.Count = 1) Then edite2()
+            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.ContainsFocus) Then edite2()
         End If
 
         If e.KeyCode = Keys.F5 Then
-            If BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.SelectedCells.Count = 1 Then
+            If BindingNavigator1.Focused Or t3.Focused Or DataGridView1.Focused Or DataGridView1.ContainsFocus Then
                 delete1()
             End If
-            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.SelectedCells.Count = 1) Then delete2()
+            If (BindingNavigator2.Focused Or t5.Focused Or DataGridView2.Focused Or DataGridView2.ContainsFocus) Then delete2()
         End If
     End Sub
 
