@@ -352,6 +352,7 @@ Public Class F_Frm_Ev_Hokm_Kosor_moshakhasat
             objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & set_data.code_karbar & " and code =" & Val(t5.Tag) & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             F_Frm_Ev_Hokm_Kosor.dg2_show()
         Catch ex As SqlClient.SqlException
+            Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Function
         End Try
         F_Frm_Ev_Hokm_Kosor.set_dg1_show()
