@@ -233,12 +233,13 @@ Public Class A_Frm_jadvale_Peivast
             cmd.ExecuteNonQuery()
             ' Keeps bands contiguous: the next band's lower amount becomes this band's upper
             ' amount. Example: band 2's upper is saved as 5,000, so band 3's lower becomes 5,000.
-            ' This runs only if the save succeeded, and failures of either statement are
-            ' swallowed.
+            ' This runs only if the save succeeded. A failed save is shown to the user and the
+            ' screen is not reset.
             objDbfunctions.FunQry("update p_jadval_peyvastmaliat set mablag_az='" & Val(TextBox3.Tag) & "'   where code_peyvast ='" & Val(TextboxX_fensaroAll1.Text) + 1 & "' and code_makhfi = '" & Val(A_Frm_Etelaate_Maliat.TextboxX_fensaroAll3.Text) & "'   and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
 
         Catch ex As Exception
-
+            ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
         ' After a save, the last row becomes current but stays unselected, so edit and delete need
         ' an explicit click.
