@@ -27,7 +27,7 @@ Public Class Form_Ertebate_markaz_Hazine
     End Sub
     ''' <summary>
     ''' Every way of closing, including the cancel button and Esc, runs this save. An exception ends
-    ''' it quietly, and rows already written stay written.
+    ''' it with an error message, and rows already written stay written.
     ''' </summary>
     Private Sub Form_Ertebate_markaz_Hazine_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
@@ -95,7 +95,7 @@ Public Class Form_Ertebate_markaz_Hazine
 
             End If
         Catch ex As Exception
-
+            Pmsgbox.ShowMessage(MsgMode.ErrorMsg, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
