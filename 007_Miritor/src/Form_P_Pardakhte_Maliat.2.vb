@@ -29,7 +29,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
                 ' already used.
                 If dt_codh_hesab.Rows.Count < 1 Then
                     Pmsgbox.ShowMessage(1, "شماره چک قابل استفاده نیست  ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.ApplicationModal)
-                    Me.t11.Focus()
+                    Me.t10.Focus()
                     ok = False
                 End If
             End If
