@@ -77,7 +77,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
             ' must be valid.
             If Not IsDate(tabdil(Trim(t11.Text))) And (control_shomare_chek = True Or Trim(t11.Text) <> "") Then
                 Pmsgbox.ShowMessage(1, "لطفا تاریخ چک را صحیح وارد نمائید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                t12.Focus()
+                t11.Focus()
                 Exit Sub
             End If
             ' The payee is required only when control_shomare_chek is on.
@@ -285,6 +285,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
     Private Sub Reset()
         DbShow()
         t1.Enabled = True
+        BtnNew.Enabled = True
 
         t1.Text = " "
         t1.Clear()
