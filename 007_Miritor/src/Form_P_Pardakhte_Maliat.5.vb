@@ -51,7 +51,7 @@ Partial Public Class Form_P_Pardakhte_Maliat
             Try
                 fcommand.ExecuteNonQuery()
             Catch ex As Exception
-
+                ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
 
         End If
