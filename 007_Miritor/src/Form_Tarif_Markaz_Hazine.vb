@@ -210,6 +210,7 @@ Public Class Form_Tarif_Markaz_Hazine
         Dim d1 As DataTable
         Dim d As DataTable
         Dim cmded As SqlCommand
+        Dim insertFailed As Boolean = False
         If SaveToolStripButton.Enabled = False Then Exit Sub
 
 
@@ -306,14 +307,20 @@ Public Class Form_Tarif_Markaz_Hazine
                         cmd.Parameters.AddWithValue("@gofl", Val(CheckBoxX1.Checked))
                         cmd.Parameters.AddWithValue("@sabt", 1)
                         cmd.Parameters.AddWithValue("@flag", 0)
-                        ' A failed insert for one year is ignored, and the loop goes on to the
+                        ' A failed insert for one year is noted, and the loop goes on to the
                         ' next year.
                         Try
                             cmd.ExecuteNonQuery()
                         Catch ex As Exception
+                            insertFailed = True
                         End Try
                     End If
                 Next
+                If insertFailed Then
+                    Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است ", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
+                                         System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
+                End If
 
             End If
         Else
@@ -328,7 +335,9 @@ Public Class Form_Tarif_Markaz_Hazine
             Try
                 cmded.ExecuteNonQuery()
             Catch ex As Exception
-
+                Pmsgbox.ShowMessage(1, "اطلاعات فوق ثبت نشده است ", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
+                                     System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                Exit Sub
             End Try
         End If
 
