@@ -324,9 +324,14 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' "code_name" joined by "_" with no spaces. Cells 2 to 6 hold the main parts
                     ' and cells 7 to 11 the sub-account parts. These cells get the Double from Val
                     ' without CInt, so this branch has no Int32 overflow. In the no-sub path
-                    ' code_v1hp and code_v2hp are zeroed, but cells 7 to 11 are not written.
+                    ' code_v1hp, code_v2hp and cells 7 to 11 are all zeroed.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+                        C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(7).Value = 0
+                        C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(8).Value = 0
+                        C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(9).Value = 0
+                        C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(10).Value = 0
+                        C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(11).Value = 0
                         C_Frm_Ep_hesab.code_v1hp = 0
                         C_Frm_Ep_hesab.code_v2hp = 0
                     Else
@@ -352,6 +357,11 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' C_Frm_Ep_hesab.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+                        C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(7).Value = 0
+                        C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(8).Value = 0
+                        C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(9).Value = 0
+                        C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(10).Value = 0
+                        C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(11).Value = 0
                         C_Frm_Ep_hesab.code_v1hp = 0
                         C_Frm_Ep_hesab.code_v2hp = 0
                     Else
@@ -385,6 +395,11 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     ' C_Frm_Ep_hesab.
                     If DataGridView2.Rows.Count < 1 Then
                         C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(1).Value = Trim(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString)
+                        C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(7).Value = 0
+                        C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(8).Value = 0
+                        C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(9).Value = 0
+                        C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(10).Value = 0
+                        C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(11).Value = 0
                         C_Frm_Ep_hesab.code_v1hp = 0
                         C_Frm_Ep_hesab.code_v2hp = 0
                     Else
@@ -443,30 +458,42 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                 ' Under this tab one grid holds the whole account path, and its codes sit in even
                 ' columns in reverse order: 14 is code_g, 12 code_k, 10 code_m, 8 code_t, 6
                 ' code_t2, 4 code_v1 and 2 code_v2. Every branch below reads these fixed indexes,
-                ' so adding or moving a column in DataGridView3 shifts them all. No branch here
-                ' handles Frm_KososoiyatAvamel, so for that value this tab writes nothing and only
-                ' closes the window.
+                ' so adding or moving a column in DataGridView3 shifts them all. Frm_KososoiyatAvamel
+                ' is handled as under TabItem7, with the table chosen by Combobox_fensaro1.
                 If active_form = "taahodat_Estekhdam" Then
                     D_Frm_Av_marefi_Taahodat_karfarma11.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
                     D_Frm_Av_marefi_Taahodat_karfarma11.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
-                    ' This UPDATE sets columns only up to code_v2. code_m1, code_m2 and code_m3
-                    ' are not in it, so the row keeps whatever it held before. The TabItem7
-                    ' branches write all five sub-account fields.
-                    objDbfunctions.FunQry("UPDATE p_taahodat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "' where name_taahodat=N'" & Replace(Trim(D_Frm_Av_marefi_Taahodat_karfarma11.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_marefi_Taahodat_karfarma11.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+                    ' The grid holds parts only up to code_v2, so code_m1, code_m2 and code_m3
+                    ' are written as zero, as in the TabItem7 no-sub path.
+                    objDbfunctions.FunQry("UPDATE p_taahodat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_taahodat=N'" & Replace(Trim(D_Frm_Av_marefi_Taahodat_karfarma11.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_marefi_Taahodat_karfarma11.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
 
                 End If
                 ' *****************
                 If active_form = "Mazaya_Estekhdam" Then
                     D_Frm_Av_Marefi_Mazaya1.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
                     D_Frm_Av_Marefi_Mazaya1.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
-                    objDbfunctions.FunQry("UPDATE p_mazaya_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "' where name_mazaya=N'" & Replace(Trim(D_Frm_Av_Marefi_Mazaya1.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_Marefi_Mazaya1.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("UPDATE p_mazaya_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_mazaya=N'" & Replace(Trim(D_Frm_Av_Marefi_Mazaya1.TextBoxX6.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_Marefi_Mazaya1.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
 
                 End If
                 '**************************************************
                 If active_form = "kosorat_Estekhdam" Then
                     D_Frm_Av_marefi_Kosorat1.DataGridView3.CurrentRow.Cells(2).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
                     D_Frm_Av_marefi_Kosorat1.DataGridView3.CurrentRow.Cells(3).Value = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
-                    objDbfunctions.FunQry("UPDATE p_kosorat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "' where name_kosorat=N'" & Replace(Trim(D_Frm_Av_marefi_Kosorat1.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_marefi_Kosorat1.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+                    objDbfunctions.FunQry("UPDATE p_kosorat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_kosorat=N'" & Replace(Trim(D_Frm_Av_marefi_Kosorat1.TextBoxX5.Text), "'", "''") & "' and code_estekhdam='" & CStr(Val(D_Frm_Av_marefi_Kosorat1.DataGridView3.CurrentRow.Cells(0).Value.ToString)) & "' ", ClsFunction.DataType.DataTable)
+                End If
+                '***********************
+                If active_form = "Frm_KososoiyatAvamel" Then
+                    Frm_KososoiyatAvamel.DataGridView1.CurrentRow.Cells(17).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+                    Frm_KososoiyatAvamel.DataGridView1.CurrentRow.Cells(18).Value = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
+                    If Frm_KososoiyatAvamel.Combobox_fensaro1.SelectedIndex = 1 Then
+                        objDbfunctions.FunQry("UPDATE p_mazaya_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_mazaya=N'" & Replace(Trim(Frm_KososoiyatAvamel.DataGridView1.CurrentRow.Cells(0).Value.ToString), "'", "''") & "' and code_estekhdam='" & Replace(Frm_KososoiyatAvamel.te1.Text, "'", "''") & "'  ", ClsFunction.DataType.DataTable)
+                    End If
+                    If Frm_KososoiyatAvamel.Combobox_fensaro1.SelectedIndex = 2 Then
+                        objDbfunctions.FunQry("UPDATE p_kosorat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_kosorat=N'" & Replace(Trim(Frm_KososoiyatAvamel.DataGridView1.CurrentRow.Cells(0).Value.ToString), "'", "''") & "' and code_estekhdam='" & Replace(Frm_KososoiyatAvamel.te1.Text, "'", "''") & "'  ", ClsFunction.DataType.DataTable)
+                    End If
+                    If Frm_KososoiyatAvamel.Combobox_fensaro1.SelectedIndex = 3 Then
+                        objDbfunctions.FunQry("UPDATE p_taahodat_estekhdam_hesab set code_g='" & CStr(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)) & "',code_k='" & CStr(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)) & "',code_m='" & CStr(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)) & "',code_t='" & CStr(Val(DataGridView3.CurrentRow.Cells(8).Value.ToString)) & "',code_t2='" & CStr(Val(DataGridView3.CurrentRow.Cells(6).Value.ToString)) & "',code_v1='" & CStr(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)) & "',code_v2='" & CStr(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)) & "',code_m1='0',code_m2='0',code_m3='0' where name_taahodat=N'" & Replace(Trim(Frm_KososoiyatAvamel.DataGridView1.CurrentRow.Cells(0).Value.ToString), "'", "''") & "' and code_estekhdam='" & Replace(Frm_KososoiyatAvamel.te1.Text, "'", "''") & "'  ", ClsFunction.DataType.DataTable)
+                    End If
                 End If
                 '***********************
                 If active_form = "B_Frm_sazeman" Then
@@ -484,12 +511,15 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                 End If
                 '*************************
                 If active_form = "D_Frm_Av_Marefi_Mazaya" Then
-                    ' code_m1, code_m2 and code_m3 of this form are not set under this tab and
-                    ' keep their previous values.
+                    ' The grid holds parts only up to code_v2, so code_m1, code_m2 and code_m3 of
+                    ' this form are set to 0.
                     D_Frm_Av_Marefi_Mazaya1.TextBoxX3.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString)
                     D_Frm_Av_Marefi_Mazaya1.TextBoxX2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     D_Frm_Av_Marefi_Mazaya1.code_v1 = CInt(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString))
                     D_Frm_Av_Marefi_Mazaya1.code_v2 = CInt(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString))
+                    D_Frm_Av_Marefi_Mazaya1.code_m1 = 0
+                    D_Frm_Av_Marefi_Mazaya1.code_m2 = 0
+                    D_Frm_Av_Marefi_Mazaya1.code_m3 = 0
                     D_Frm_Av_Marefi_Mazaya1.code_g = CInt(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString))
                     D_Frm_Av_Marefi_Mazaya1.code_k = CInt(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString))
                     D_Frm_Av_Marefi_Mazaya1.code_m = CInt(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString))
@@ -503,6 +533,9 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     D_Frm_Av_marefi_Kosorat1.TextBoxX2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     D_Frm_Av_marefi_Kosorat1.code_v1 = CInt(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString))
                     D_Frm_Av_marefi_Kosorat1.code_v2 = CInt(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString))
+                    D_Frm_Av_marefi_Kosorat1.code_m1 = 0
+                    D_Frm_Av_marefi_Kosorat1.code_m2 = 0
+                    D_Frm_Av_marefi_Kosorat1.code_m3 = 0
                     D_Frm_Av_marefi_Kosorat1.code_g = CInt(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString))
                     D_Frm_Av_marefi_Kosorat1.code_k = CInt(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString))
                     D_Frm_Av_marefi_Kosorat1.code_m = CInt(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString))
@@ -515,6 +548,9 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     D_Frm_Av_marefi_Taahodat_karfarma11.TextBoxX2.Text = Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     D_Frm_Av_marefi_Taahodat_karfarma11.code_v1 = CInt(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString))
                     D_Frm_Av_marefi_Taahodat_karfarma11.code_v2 = CInt(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString))
+                    D_Frm_Av_marefi_Taahodat_karfarma11.code_m1 = 0
+                    D_Frm_Av_marefi_Taahodat_karfarma11.code_m2 = 0
+                    D_Frm_Av_marefi_Taahodat_karfarma11.code_m3 = 0
                     D_Frm_Av_marefi_Taahodat_karfarma11.code_g = CInt(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString))
                     D_Frm_Av_marefi_Taahodat_karfarma11.code_k = CInt(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString))
                     D_Frm_Av_marefi_Taahodat_karfarma11.code_m = CInt(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString))
@@ -524,10 +560,13 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                 '*******************************************
                 If active_form = "C_Frm_Ep_hesab_hpR" Then
                     ' Only cells 7 and 8 get sub-account parts under this tab. Cells 9, 10 and 11
-                    ' of the row keep the values they held before.
+                    ' are set to 0.
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(1).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(7).Value = Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(8).Value = Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)
+                    C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(9).Value = 0
+                    C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(10).Value = 0
+                    C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(11).Value = 0
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(2).Value = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(3).Value = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView1.CurrentRow.Cells(4).Value = Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)
@@ -542,6 +581,9 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(1).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(7).Value = Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(8).Value = Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)
+                    C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(9).Value = 0
+                    C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(10).Value = 0
+                    C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(11).Value = 0
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(2).Value = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(3).Value = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView3.CurrentRow.Cells(4).Value = Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)
@@ -562,6 +604,9 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(1).Value = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "_" & Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(7).Value = Val(DataGridView3.CurrentRow.Cells(4).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(8).Value = Val(DataGridView3.CurrentRow.Cells(2).Value.ToString)
+                    C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(9).Value = 0
+                    C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(10).Value = 0
+                    C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(11).Value = 0
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(2).Value = Val(DataGridView3.CurrentRow.Cells(14).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(3).Value = Val(DataGridView3.CurrentRow.Cells(12).Value.ToString)
                     C_Frm_Ep_hesab.DataGridView2.CurrentRow.Cells(4).Value = Val(DataGridView3.CurrentRow.Cells(10).Value.ToString)
@@ -591,11 +636,14 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                 End If
                 '**********************
                 If active_form = "C_Frm_Ep_hesab_vam1" Then
-                    ' Only gv1 and zv1 of the sub-account parts are set here. m11, m21 and m31
-                    ' keep their previous values.
+                    ' Only gv1 and zv1 of the sub-account parts come from the grid. m11, m21 and m31
+                    ' are set to 0.
                     D_Frm_Av_Vam_Fardi.t9.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & " _ " & Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     D_Frm_Av_Vam_Fardi.gv1 = CInt(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString))
                     D_Frm_Av_Vam_Fardi.zv1 = CInt(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString))
+                    D_Frm_Av_Vam_Fardi.m11 = 0
+                    D_Frm_Av_Vam_Fardi.m21 = 0
+                    D_Frm_Av_Vam_Fardi.m31 = 0
                     D_Frm_Av_Vam_Fardi.g1 = CInt(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString))
                     D_Frm_Av_Vam_Fardi.k1 = CInt(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString))
                     D_Frm_Av_Vam_Fardi.m1 = CInt(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString))
@@ -605,10 +653,13 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
                 End If
                 '*******************************************
                 If active_form = "C_Frm_Ep_hesab_vam2" Then
-                    ' As in the vam1 branch above, m12, m22 and m32 are not touched here.
+                    ' As in the vam1 branch above, m12, m22 and m32 are set to 0.
                     D_Frm_Av_Vam_Fardi.t10.Text = Trim(DataGridView3.CurrentRow.Cells(0).Value.ToString) & " _ " & Trim(DataGridView3.CurrentRow.Cells(1).Value.ToString)
                     D_Frm_Av_Vam_Fardi.gv2 = CInt(Val(DataGridView3.CurrentRow.Cells(4).Value.ToString))
                     D_Frm_Av_Vam_Fardi.zv2 = CInt(Val(DataGridView3.CurrentRow.Cells(2).Value.ToString))
+                    D_Frm_Av_Vam_Fardi.m12 = 0
+                    D_Frm_Av_Vam_Fardi.m22 = 0
+                    D_Frm_Av_Vam_Fardi.m32 = 0
                     D_Frm_Av_Vam_Fardi.g2 = CInt(Val(DataGridView3.CurrentRow.Cells(14).Value.ToString))
                     D_Frm_Av_Vam_Fardi.k2 = CInt(Val(DataGridView3.CurrentRow.Cells(12).Value.ToString))
                     D_Frm_Av_Vam_Fardi.m2 = CInt(Val(DataGridView3.CurrentRow.Cells(10).Value.ToString))
