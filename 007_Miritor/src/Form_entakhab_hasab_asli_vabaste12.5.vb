@@ -103,7 +103,7 @@ Partial Public Class Form_entakhab_hasab_asli_vabaste12
         ' Right arrow leaves the grid for TextBoxX1 and clears the selection and current cell.
         If e.KeyCode = Keys.Right Then
             TextBoxX1.Focus()
-            DataGridView2.CurrentRow.Selected = False
+            If DataGridView2.CurrentRow IsNot Nothing Then DataGridView2.CurrentRow.Selected = False
             DataGridView2.CurrentCell = Nothing
         End If
 
