@@ -412,7 +412,7 @@ Partial Public Class Form_salmali
                 Dim cmd8 As New SqlCommand
                 cmd8.Connection = ClsFunction.setcon()
                 cmd8.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd8.Parameters.AddWithValue("@salmali", 1)
+                cmd8.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd8.Parameters.AddWithValue("@r", 2)
                 cmd8.Parameters.AddWithValue("@code_h", "")
                 cmd8.Parameters.AddWithValue("@name_h", "مازاد درآمد بر هزینه پایان دوره")
@@ -433,7 +433,7 @@ Partial Public Class Form_salmali
                 Dim cmd9 As New SqlCommand
                 cmd9.Connection = ClsFunction.setcon()
                 cmd9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd9.Parameters.AddWithValue("@salmali", 1)
+                cmd9.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd9.Parameters.AddWithValue("@r", 1)
                 cmd9.Parameters.AddWithValue("@code_h", "")
                 cmd9.Parameters.AddWithValue("@name_h", "مازاد درآمد بر هزینه اول دوره")
@@ -454,7 +454,7 @@ Partial Public Class Form_salmali
                 Dim cmd2 As New SqlCommand
                 cmd2.Connection = ClsFunction.setcon()
                 cmd2.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd2.Parameters.AddWithValue("@salmali", 1)
+                cmd2.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd2.Parameters.AddWithValue("@r", 3)
                 cmd2.Parameters.AddWithValue("@code_h", "815001")
                 cmd2.Parameters.AddWithValue("@name_h", "اسناد دریافتنی نزد صندوق")
@@ -471,7 +471,7 @@ Partial Public Class Form_salmali
                 Dim cmd3 As New SqlCommand
                 cmd3.Connection = ClsFunction.setcon()
                 cmd3.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd3.Parameters.AddWithValue("@salmali", 1)
+                cmd3.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd3.Parameters.AddWithValue("@r", 4)
                 cmd3.Parameters.AddWithValue("@code_h", "816001")
                 cmd3.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی نزد صندوق")
@@ -488,7 +488,7 @@ Partial Public Class Form_salmali
                 Dim cmd4 As New SqlCommand
                 cmd4.Connection = ClsFunction.setcon()
                 cmd4.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd4.Parameters.AddWithValue("@salmali", 1)
+                cmd4.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd4.Parameters.AddWithValue("@r", 5)
                 cmd4.Parameters.AddWithValue("@code_h", "815002")
                 cmd4.Parameters.AddWithValue("@name_h", "اسناد دریافتنی نزد بانکها")
@@ -505,7 +505,7 @@ Partial Public Class Form_salmali
                 Dim cmd5 As New SqlCommand
                 cmd5.Connection = ClsFunction.setcon()
                 cmd5.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd5.Parameters.AddWithValue("@salmali", 1)
+                cmd5.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd5.Parameters.AddWithValue("@r", 6)
                 cmd5.Parameters.AddWithValue("@code_h", "816002")
                 cmd5.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی نزد بانکها")
@@ -522,7 +522,7 @@ Partial Public Class Form_salmali
                 Dim cmd6 As New SqlCommand
                 cmd6.Connection = ClsFunction.setcon()
                 cmd6.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd6.Parameters.AddWithValue("@salmali", 1)
+                cmd6.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd6.Parameters.AddWithValue("@r", 7)
                 cmd6.Parameters.AddWithValue("@code_h", "815003")
                 cmd6.Parameters.AddWithValue("@name_h", "اسناد دریافتنی برگشتی")
@@ -539,7 +539,7 @@ Partial Public Class Form_salmali
                 Dim cmd7 As New SqlCommand
                 cmd7.Connection = ClsFunction.setcon()
                 cmd7.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd7.Parameters.AddWithValue("@salmali", 1)
+                cmd7.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd7.Parameters.AddWithValue("@r", 8)
                 cmd7.Parameters.AddWithValue("@code_h", "816003")
                 cmd7.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی برگشتی")
