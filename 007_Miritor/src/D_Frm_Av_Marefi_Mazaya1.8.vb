@@ -18,7 +18,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Dim dt_kol As New DataTable
         ' A row with sale_sodor or mahe_sodor still '0' is a benefit whose settings were never
         ' completed. Each one is listed by name and employment type in the prompt below.
-        dt_kol = objDbfunctions.FunQry("select name_mazaya ,code_estekhdam from p_av_mazaya_khososiat where sale_sodor='0' or mahe_sodor='0' ", DataType.DataTable)
+        dt_kol = objDbfunctions.FunQry("select name_mazaya ,code_estekhdam from p_av_mazaya_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
         If dt_kol.Rows.Count > 0 Then
             Dim str_name As String = ""
             Dim ik As Integer = 0
@@ -45,8 +45,8 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             objDbfunctions.FunQry("delete from p_avmazaya_mohasebat " & _
                   "where (name_mazaya+'/'+ cast(code_khososiat as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))" & _
                   " in(select  (name_mazaya+'/'+ cast(code_makhfi as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))" & _
-                  "  from p_av_mazaya_khososiat where sale_sodor='0' or mahe_sodor='0' and  p_avmazaya_mohasebat.name_mazaya=name_mazaya and p_avmazaya_mohasebat.code_estekhdam=code_estekhdam) ", DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_av_mazaya_khososiat where sale_sodor='0' or mahe_sodor='0' ", DataType.DataTable)
+                  "  from p_av_mazaya_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and  p_avmazaya_mohasebat.name_mazaya=name_mazaya and p_avmazaya_mohasebat.code_estekhdam=code_estekhdam) and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_av_mazaya_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", DataType.DataTable)
         End If
         Dim sel_page As String
         ' An empty Tag means no benefit is selected, so there is nothing unsaved or flagged to
