@@ -469,6 +469,22 @@ Partial Public Class PayrollTests
         Assert.Equal(0, Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1", name, Scope).Rows.Count)
     End Sub
 
+    ' "معرفی کارکرد", opened and closed: the properties another council left unfinished (issue
+    ' year 0) stay; closing clears only the council's own.
+    <Fact>
+    Public Sub ClosingTheWorkItemsKeepsAnotherCouncilsUnfinishedProperties()
+        Session()
+        Dim name As String = "کارکرد " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9902"
+        Query("insert into p_av_karkard_khososiat(name_karkard,code_makhfi,code_estekhdam,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f) f.Close()))
+            Assert.Equal(1, Query("select name_karkard from p_av_karkard_khososiat where name_karkard=@p0 and code_dy=@p1", name, other).Rows.Count)
+        Finally
+            Query("delete from p_av_karkard_khososiat where code_dy=@p0", other)
+        End Try
+    End Sub
+
     ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
     <Fact>
     Public Sub SocialSecurityPayLimitsAreSaved()
