@@ -485,6 +485,22 @@ Partial Public Class PayrollTests
         End Try
     End Sub
 
+    ' "معرفی مزایا", opened and closed: the properties another council left unfinished (issue
+    ' year 0) stay; closing clears only the council's own.
+    <Fact>
+    Public Sub ClosingTheEarningsKeepsAnotherCouncilsUnfinishedProperties()
+        Session()
+        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9902"
+        Query("insert into p_av_mazaya_khososiat(name_mazaya,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمزایاوکسواتToolStripMenuItem1")),
+                    Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f) f.Close()))
+            Assert.Equal(1, Query("select name_mazaya from p_av_mazaya_khososiat where name_mazaya=@p0 and code_dy=@p1", name, other).Rows.Count)
+        Finally
+            Query("delete from p_av_mazaya_khososiat where code_dy=@p0", other)
+        End Try
+    End Sub
+
     ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
     <Fact>
     Public Sub SocialSecurityPayLimitsAreSaved()
