@@ -518,6 +518,23 @@ Partial Public Class PayrollTests
         Assert.Equal({0, 0}, listed.ToArray())
     End Sub
 
+    ' "اول دوره ذخیره سنوات" (ذخیره سنوات): a search of the staff by a code or a name typed
+    ' with an apostrophe lists none, and the window goes on.
+    <Fact>
+    Public Sub SeveranceOpeningSearchTakesAnApostrophe()
+        Session()
+        Dim listed As New List(Of Integer)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اولدورهذخیرهسنواتToolStripMenuItem")),
+                Window(Of D_Frm_Av_Sanavat_Avalye)(Sub(f)
+                                                       For Each pair In {({"TextBox1", "1'"}), ({"TextBox2", "علی'"})}
+                                                           Field(Of Control)(f, pair(0)).Text = pair(1)
+                                                           listed.Add(Field(Of DataGridView)(f, "DataGridView1").Rows.Count)
+                                                       Next
+                                                       f.Close()
+                                                   End Sub))
+        Assert.Equal({0, 0}, listed.ToArray())
+    End Sub
+
     ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
     <Fact>
     Public Sub SocialSecurityPayLimitsAreSaved()
