@@ -535,6 +535,44 @@ Partial Public Class PayrollTests
         Assert.Equal({0, 0}, listed.ToArray())
     End Sub
 
+    ' "معرفی کارکرد": the properties of a work-time item, copied (کپی خصوصیات) and pasted
+    ' (جایگذاری خصوصیات) on another item, are the council's own, also where another council's item
+    ' of the same name holds later ones.
+    <Fact>
+    Public Sub PastedWorkItemTakesTheCouncilsOwnProperties()
+        Session()
+        Dim suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6), typeName As String = "کارگر " & suffix, type As Integer
+        Dim source As String = "کارکرد " & suffix, target As String = "کارکرد دوم " & suffix, other As String = "9902"
+        Dim typeCode As Func(Of Integer) = Function() type
+        Try
+            Payroll(EmploymentType(typeName),
+                    Window(Of Frm_Main_payroll)(Sub(m) type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", typeName)),
+                    WorkItem(source, typeCode),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           Click(f, "NewToolStripButton")
+                                                           Field(Of Control)(f, "TextBox2").Text = target
+                                                           Click(f, "SaveToolStripButton")
+                                                           f.Close()
+                                                       End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main)
+                                                    Query("insert into p_av_karkard_khososiat(name_karkard,code_makhfi,code_estekhdam,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,99,@p1,@p2,1,@p2,1,1,0,'0','0','0','0',@p3)", source, type, Year, other)
+                                                    Click(main, "معرفیکارکردToolStripMenuItem")
+                                                End Sub),
+                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                           Dim grid As DataGridView = Field(Of DataGridView)(f, "DataGridView2")
+                                                           ClickRow(grid, 0, source)
+                                                           Click(f, "ToolStripMenuItem5")
+                                                           grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = target).Cells(2).Value = True
+                                                           Click(f, "ToolStripMenuItem6")
+                                                           f.Close()
+                                                       End Sub))
+        Finally
+            Query("delete from p_av_karkard_khososiat where code_dy=@p0", other)
+        End Try
+        Assert.Equal({CStr(Year)}, Query("select sale_sodor from p_av_karkard_khososiat where name_karkard=@p0 and code_estekhdam=@p1 and code_dy=@p2", target, type, Scope).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
+    End Sub
+
     ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
     <Fact>
     Public Sub SocialSecurityPayLimitsAreSaved()
