@@ -101,9 +101,9 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                         ' Finds the same person's latest leave of this type in the fiscal year.
                         ' When editing, only leaves with a lower shomare count. If there are none,
                         ' the subquery yields NULL and no row comes back, so the check is skipped.
-                        dt = objDbfunctions.FunQry("SELECT end_date,in_date from  p_morakhasi_mojavez_show where shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "' and shomare<'" & Val(TextBox5.Text) & "' )", ClsFunction.DataType.DataTable)
+                        dt = objDbfunctions.FunQry("SELECT end_date,in_date from  p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "' and shomare<'" & Val(TextBox5.Text) & "' )", ClsFunction.DataType.DataTable)
                     Else
-                        dt = objDbfunctions.FunQry("SELECT end_date,in_date from  p_morakhasi_mojavez_show where shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "'  )", ClsFunction.DataType.DataTable)
+                        dt = objDbfunctions.FunQry("SELECT end_date,in_date from  p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "'  )", ClsFunction.DataType.DataTable)
                     End If
                     If dt.Rows.Count > 0 Then
                         ' A previous end_date on or after the new start, or a previous in_date on
@@ -122,7 +122,7 @@ Partial Public Class D_Frm_Av_Morakhasi_Mojavez
                     ' A leave after this one can exist only when editing, so new entries skip this
                     ' check.
                     If Trim(TextBox5.Text) <> "" Then
-                        dt = objDbfunctions.FunQry("SELECT start_date,in_date from  p_morakhasi_mojavez_show where shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "' and shomare>'" & Val(TextBox5.Text) & "' )", ClsFunction.DataType.DataTable)
+                        dt = objDbfunctions.FunQry("SELECT start_date,in_date from  p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and shomare =(select max(shomare) as max from p_morakhasi_mojavez_show where salmali='" & set_data.id_salmali & "' and code_morakhasi='" & code_morakhasi & "'  and code_p=N'" & Replace(Trim(TextBox6.Text), "'", "''") & "' and shomare>'" & Val(TextBox5.Text) & "' )", ClsFunction.DataType.DataTable)
 
                         If dt.Rows.Count > 0 Then
                             ' Mirrors the previous-leave test. A following start_date or in_date
