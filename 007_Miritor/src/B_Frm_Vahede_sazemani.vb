@@ -349,7 +349,15 @@ Public Class B_Frm_Vahede_sazemani
         dt = objDbfunctions.FunQry(" SELECT id,nod_name,parentId,sath FROM p_vahed_sazemani " & _
                                    " where code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  " & _
                                    "  ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable)
+        ' A row whose parent is not in the tree yet waits for a later pass.
+        Dim added(dt.Rows.Count - 1) As Boolean
+        Dim progress As Boolean = True
+        Do While progress
+        progress = False
         For i As Integer = 0 To dt.Rows.Count - 1
+            If added(i) OrElse (Val(dt.Rows(i)(2).ToString) <> -1 AndAlso Me.TreeView1.Nodes.Find(Trim(dt.Rows(i)(2).ToString), True).Length = 0) Then Continue For
+            added(i) = True
+            progress = True
 
             Me.TreeView1.SelectedNode = Nothing
 
@@ -386,6 +394,7 @@ Public Class B_Frm_Vahede_sazemani
             End If
 
         Next
+        Loop
 
         Me.TreeView1.CollapseAll()
 
