@@ -482,7 +482,15 @@ Public Class B_Frm_Poste_sazemani
         ' Roots (ParentId -1) sort first. Each child is attached by looking up keys from its root
         ' downward, so its ancestors' nodes must already be in the tree when its row is reached.
         dt = CType(objDbfunctions.FunQry(" SELECT code_post,id,name_post,parentId,sath FROM p_poste_sazemani  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable), DataTable)
+        ' A row whose parent is not in the tree yet waits for a later pass.
+        Dim added(dt.Rows.Count - 1) As Boolean
+        Dim progress As Boolean = True
+        Do While progress
+        progress = False
         For i As Integer = 0 To dt.Rows.Count - 1
+            If added(i) OrElse (Val(dt.Rows(i)(3).ToString) <> -1 AndAlso TreeView1.Nodes.Find(Trim(dt.Rows(i)(3).ToString), True).Length = 0) Then Continue For
+            added(i) = True
+            progress = True
             ' Changing SelectedNode raises AfterSelect; reset_kol clears gofl before calling this,
             ' so these selections run no queries.
             TreeView1.SelectedNode = Nothing
@@ -516,6 +524,7 @@ Public Class B_Frm_Poste_sazemani
                 TreeView1.Nodes.Add(v)
             End If
         Next
+        Loop
         TreeView1.CollapseAll()
     End Sub
     ''' <summary>
