@@ -246,6 +246,31 @@ Partial Public Class PayrollTests
         Assert.Equal({""}, villageListed)
     End Sub
 
+    ' "معرفی مرخصی": a leave type on a work-time item whose name holds a percent sign (مرخصی 50%),
+    ' picked with F1, is saved.
+    <Fact>
+    Public Sub LeaveTypeOnAnItemWithAPercentSignIsSaved()
+        Dim type As String = "قراردادی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim item As String = "مرخصی 50% " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As Integer
+        Payroll(EmploymentType(type),
+                Window(Of Frm_Main_payroll)(Sub(main) code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)),
+                WorkItem(item, Function() code),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمرخصیToolStripMenuItem")),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Click(f, "newToolStripButton")
+                                                  Press(f, "TextBoxX1", Keys.F1)
+                                              End Sub),
+                Window(Of F1_Frm_Av_karkard)(Sub(picker) Pick(picker, item)),
+                Window(Of D_Frm_Av_Morakhasi)(Sub(f)
+                                                  Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
+                                                  Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
+                                                  Click(f, "saveToolStripButton")
+                                                  f.Close()
+                                              End Sub))
+        Assert.True(Query("select code_morakhasi from p_av_moarefi_morakhasi where name_karkard=@p0", item).Rows.Count = 1, String.Join(" / ", Shown))
+    End Sub
+
     ' "معرفی شهرها": a country saved on the first tab and opened there (double click) lists on the
     ' provinces tab a province saved there, which has no city yet, with its code; choosing the
     ' province's row reads that code.
