@@ -260,6 +260,28 @@ Partial Public Class PayrollTests
         Assert.Equal(insurer, rows.Rows(0)("name_sazeman").ToString().Trim())
     End Sub
 
+    ' "انواع استخدام": F1 in the health-insurance branch box of a new employment type lists the
+    ' branches of insurance organisations only, not a tax office's branch.
+    <Fact>
+    Public Sub EmploymentTypesInsurancePickerListsOnlyInsurers()
+        Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim office As String = "اداره دارایی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim listed As String() = Nothing
+        Payroll(OrganisationWithBranch(branch, office, "دارایی"),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "انواعاستخدامToolStripMenuItem1")),
+                Window(Of B_Frm_Estekhtam)(Sub(f)
+                                               Click(f, "NewToolStripButton")
+                                               Press(f, "t10", Keys.F1)
+                                           End Sub),
+                Window(Of F1_Frm_Sazeman)(Sub(picker)
+                                              Application.RaiseIdle(EventArgs.Empty)
+                                              listed = Field(Of DataGridView)(picker, "DataGridView1").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells(0).Value & "")).ToArray()
+                                              picker.Close()
+                                          End Sub),
+                Window(Of B_Frm_Estekhtam)(Sub(f) f.Close()))
+        Assert.DoesNotContain(branch, listed)
+    End Sub
+
     ' The bank accounts salaries are paid from, which the payment vouchers and bank files name.
     <Fact>
     Public Sub BankAccountIsSaved()
