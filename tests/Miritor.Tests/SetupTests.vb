@@ -62,6 +62,54 @@ Partial Public Class PayrollTests
         Assert.Equal(unit, rows.Rows(0)("nod_name").ToString().Trim())
     End Sub
 
+    ' "واحدهای سازمانی": a unit moved under a unit made after it (its sub-unit's parent id is then
+    ' smaller than its own parent id) is shown under that unit with its sub-unit, and in
+    ' "پست های سازمانی" a post of the sub-unit, picked with F1, is saved with it.
+    <Fact>
+    Public Sub UnitMovedUnderANewerUnitIsShownAndPicked()
+        Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim post As String = "پست " & tag
+        SignIn()
+        Dim b As Integer = CInt(Query("select isnull(max(id),0) from p_vahed_sazemani where code_dy=@p0", Scope).Rows(0)(0))
+        Dim units As String(,) = {{CStr(b + 1), "اداره " & tag, "-1", "0"}, {CStr(b + 2), "قدیمی " & tag, CStr(b + 3), "2"},
+                                  {CStr(b + 3), "جدید " & tag, CStr(b + 1), "1"}, {CStr(b + 4), "زیرواحد " & tag, CStr(b + 2), "3"}}
+        For i As Integer = 0 To 3
+            Query("insert into p_vahed_sazemani(id,nod_name,ParentId,sath,code_a,code_sh,code_b,code_da,code_dy,flag,Sabt) values(@p0,@p1,@p2,@p3,'0','0','0','0',@p4,0,1)", units(i, 0), units(i, 1), units(i, 2), units(i, 3), Scope)
+        Next
+        Dim placed As String = Nothing
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "واحدهایسازمانیToolStripMenuItem")),
+                    Window(Of B_Frm_Vahede_sazemani)(Sub(f)
+                                                         Dim node As TreeNode = Field(Of TreeView)(f, "TreeView1").Nodes.Find(CStr(b + 4), True).Single()
+                                                         placed = node.Parent.Name & "/" & node.Parent.Parent.Name
+                                                         f.Close()
+                                                     End Sub),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "پستهایسازمانیToolStripMenuItem")),
+                    Window(Of B_Frm_Poste_sazemani)(Sub(f)
+                                                        Click(f, "NewRootToolStripButton")
+                                                        Field(Of Control)(f, "TextBox2").Text = post
+                                                        Press(f, "TextBox6", Keys.F1)
+                                                    End Sub),
+                    Window(Of F1_Frm_vahed_sazemani)(Sub(picker)
+                                                         Field(Of Control)(picker, "TextBox3").Text = units(3, 1)
+                                                         Dim tree As TreeView = Field(Of TreeView)(picker, "TreeView1")
+                                                         Invoke(picker, "TreeView1_KeyDown", tree, New KeyEventArgs(Keys.Enter))
+                                                     End Sub),
+                    Window(Of B_Frm_Poste_sazemani)(Sub(f)
+                                                        Field(Of Control)(f, "Tcode").Text = "P-" & tag
+                                                        Click(f, "saveToolStripButton")
+                                                        f.Close()
+                                                    End Sub))
+            Assert.Equal(CStr(b + 2) & "/" & CStr(b + 3), placed)
+            Dim rows As DataTable = Query("select id_vahed from p_poste_sazemani where name_post=@p0 and code_dy=@p1", post, Scope)
+            Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+            Assert.Equal(b + 4, CInt(rows.Rows(0)(0)))
+        Finally
+            Query("delete from p_poste_sazemani where name_post=@p0 and code_dy=@p1", post, Scope)
+            Query("delete from p_vahed_sazemani where id>@p0 and id<=@p1 and code_dy=@p2", CStr(b), CStr(b + 4), Scope)
+        End Try
+    End Sub
+
     ' "معرفی کارکرد": a work-time item is written for every council the company registered, and
     ' the session stays in the council chosen in the picker.
     <Fact>
