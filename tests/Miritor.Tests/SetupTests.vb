@@ -295,7 +295,7 @@ Partial Public Class PayrollTests
     End Sub
 
     ' "معرفی مرخصی": a leave type on a work-time item whose name holds a percent sign (مرخصی 50%),
-    ' picked with F1, is saved.
+    ' searched by its name in the F1 picker and picked there, is saved.
     <Fact>
     Public Sub LeaveTypeOnAnItemWithAPercentSignIsSaved()
         Dim type As String = "قراردادی " & Guid.NewGuid().ToString("N").Substring(0, 6)
@@ -309,7 +309,10 @@ Partial Public Class PayrollTests
                                                   Click(f, "newToolStripButton")
                                                   Press(f, "TextBoxX1", Keys.F1)
                                               End Sub),
-                Window(Of F1_Frm_Av_karkard)(Sub(picker) Pick(picker, item)),
+                Window(Of F1_Frm_Av_karkard)(Sub(picker)
+                                                 Field(Of Control)(picker, "TextBoxx4").Text = item
+                                                 Pick(picker, item)
+                                             End Sub),
                 Window(Of D_Frm_Av_Morakhasi)(Sub(f)
                                                   Field(Of ComboBox)(f, "ComboBox2").SelectedIndex = 0
                                                   Field(Of ComboBox)(f, "megyas").SelectedIndex = 0
