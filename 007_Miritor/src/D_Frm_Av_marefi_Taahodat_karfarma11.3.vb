@@ -158,7 +158,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                 Else
                     cmd.CommandText = " update" & " p_av_moarefi_taahodat set noe_taahodat=@noe_taahodat,name_taahodat=@name_taahodat, code_t=@code_t, code_m=@code_m, code_k=@code_k, code_g=@code_g, code_sazeman=@code_sazeman," &
                     " sabt=@sabt, flag=@flag " &
-                    ", code_t2=@code_t2,code_v1=@code_v1,code_v2=@code_v2,code_m1=@code_m1,code_m2=@code_m2,code_m3=@code_m3,AzHesabShaks=@AzHesabShaks where name_taahodat=N'" & Replace(Trim(TextBox2.Tag), "'", "''") & "'     and code_a='" + code_a + "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  "
+                    ", code_t2=@code_t2,code_v1=@code_v1,code_v2=@code_v2,code_m1=@code_m1,code_m2=@code_m2,code_m3=@code_m3,AzHesabShaks=@AzHesabShaks where name_taahodat=N'" & Replace(Trim(TextBox2.Tag), "'", "''") & "'     and code_a='" + set_data.code_a + "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  "
                     If (code_g <> Val(DataGridView2.CurrentRow.Cells(6).Value.ToString)) Or (code_k <> Val(DataGridView2.CurrentRow.Cells(7).Value.ToString)) _
                         Or (code_m <> Val(DataGridView2.CurrentRow.Cells(8).Value.ToString)) Or (code_t <> Val(DataGridView2.CurrentRow.Cells(9).Value.ToString)) Or (code_t2 <> Val(DataGridView2.CurrentRow.Cells(10).Value.ToString)) Then
 
