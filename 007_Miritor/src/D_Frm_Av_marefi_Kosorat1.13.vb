@@ -156,13 +156,14 @@ Jaygozari:
                 ' the max query above sees the table as it was before the batch. The same target
                 ' and employment-type pair queued twice would get the same code.
                 If insert_kosorat <> "" Then
-                    objDbfunctions.FunQry(insert_kosorat, ClsFunction.DataType.DataTable)
+                    If Not objDbfunctions.funNonQry(insert_kosorat) Then Throw New Exception(objDbfunctions.strerr)
                 End If
                 dg_show_kosorat()
                 ' Clears the copy buffer after a paste, so another paste needs a new copy first.
                 NamekosoratKoliCopy = ""
                 NoekosoratCopy = ""
             Catch ex As Exception
+                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End Try
         End If
     End Sub
@@ -192,7 +193,7 @@ Jaygozari:
             Dim dt_chek_Kosorat_Khososiat As New DataTable
             ' If settings already exist for this deduction in the current scope, the combo stays
             ' locked. Otherwise it follows the save button's enabled state.
-            dt_chek_Kosorat_Khososiat = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_kosorat_khososiat where name_kosorat=N'" & Val(TextBox2.Text) & "'    and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'   ", ClsFunction.DataType.DataTable)
+            dt_chek_Kosorat_Khososiat = objDbfunctions.FunQry("select name_kosorat,olaviat from p_av_kosorat_khososiat where name_kosorat=N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'    and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'   ", ClsFunction.DataType.DataTable)
             If dt_chek_Kosorat_Khososiat.Rows.Count < 1 Then
                 If CheckBx3.Checked = True Then
                     ComboBox6.Enabled = False
