@@ -21,10 +21,15 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
     ''' <summary>"کپی خصوصیات" on the property grid: the chosen employment type's property becomes the source of a paste.</summary>
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Try
-            IdEstekhdamCopy = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
-            IdKhososiyatCoy = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
-            salcopy = Val(DataGridView4.CurrentRow.Cells(0).Value.ToString)
-            mahcopy = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
+            ' All cells are read before any copy field is set, so a missing row keeps the last copy whole.
+            Dim newIdEstekhdam = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+            Dim newIdKhososiyat = Val(DataGridView4.CurrentRow.Cells(10).Value.ToString)
+            Dim newSal = Val(DataGridView4.CurrentRow.Cells(0).Value.ToString)
+            Dim newMah = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
+            IdEstekhdamCopy = newIdEstekhdam
+            IdKhososiyatCoy = newIdKhososiyat
+            salcopy = newSal
+            mahcopy = newMah
             NamekosoratCopy = TextBoxX7.Text.Trim
             Noekosorat = ComboBox6.SelectedIndex.ToString
         Catch ex As Exception
@@ -54,6 +59,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             Pmsgbox.ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
+        Dim tr As SqlTransaction = Nothing
         Try
             ' Targets that already have salaries or properties from the copied period on get the property undated.
             Dim later As New List(Of Integer)
@@ -74,9 +80,11 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ask = "برای نوع استخدام انتخابی خصوصیات ثبت شده است آیا می خواهید جایگذاری انجام شود؟"
             End If
             If Pmsgbox.ShowMessage(1, ask, "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = DialogResult.No Then Exit Sub
+            ' The inserts of all targets are one transaction: a failure writes none of them.
+            tr = ClsFunction.setcon().BeginTransaction()
             For Each code As Integer In targets
                 Dim m As SqlCommand = NewCommand("select isnull(max(code_makhfi),0) from p_av_kosorat_khososiat where name_kosorat=@n and code_estekhdam=@e" & Scope)
-                m.Parameters.AddWithValue("@n", TextBoxX7.Text.Trim) : m.Parameters.AddWithValue("@e", code)
+                m.Parameters.AddWithValue("@n", TextBoxX7.Text.Trim) : m.Parameters.AddWithValue("@e", code) : m.Transaction = tr
                 Dim newId As Integer = CInt(Val(m.ExecuteScalar().ToString)) + 1
                 If newId > 999999999 Then newId = 0
                 Dim undated As Boolean = later.Contains(code)
@@ -93,13 +101,20 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
                 ins.Parameters.AddWithValue("@src", NamekosoratCopy)
                 ins.Parameters.AddWithValue("@srcE", Val(IdEstekhdamCopy))
                 ins.Parameters.AddWithValue("@srcId", Val(IdKhososiyatCoy))
+                ins.Transaction = tr
                 ins.ExecuteNonQuery()
             Next
+            tr.Commit()
+            tr = Nothing
             dg_show_estekhdam()
             IdEstekhdamCopy = ""
             IdKhososiyatCoy = ""
         Catch ex As Exception
-            Pmsgbox.ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            Try
+                If tr IsNot Nothing Then tr.Rollback()
+            Catch
+            End Try
+            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End Try
     End Sub
 
