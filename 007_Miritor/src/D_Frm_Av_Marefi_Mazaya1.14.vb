@@ -216,14 +216,19 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Try
             DataGridView4.Columns(0).DataPropertyName = "sale_sodor"
             DataGridView4.Columns(2).DataPropertyName = "sale_ejra"
-            ' The copied codes pass through Val, so an empty cell gives "0" rather than "".
-            IdEstekhdamCopy = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
+            ' The copied codes pass through Val, so an empty cell gives "0" rather than "". All
+            ' cells are read before any copy field is set, so a missing row keeps the last copy.
+            Dim newIdEstekhdam = Val(DataGridView3.CurrentRow.Cells(0).Value.ToString)
             ' Column 13 holds the code that the paste matches as code_makhfi and code_khososiat.
-            IdKhososiyatCoy = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
+            Dim newIdKhososiyat = Val(DataGridView4.CurrentRow.Cells(13).Value.ToString)
             ' salcopy is read from column 2, which was just bound to sale_ejra. mahcopy is read
             ' from column 15.
-            salcopy = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
-            mahcopy = Val(DataGridView4.CurrentRow.Cells(15).Value.ToString)
+            Dim newSal = Val(DataGridView4.CurrentRow.Cells(2).Value.ToString)
+            Dim newMah = Val(DataGridView4.CurrentRow.Cells(15).Value.ToString)
+            IdEstekhdamCopy = newIdEstekhdam
+            IdKhososiyatCoy = newIdKhososiyat
+            salcopy = newSal
+            mahcopy = newMah
             NameMAzayaCopy = TextBoxX9.Text.Trim
             ' The benefit type is stored so the paste can refuse a grid showing a different type.
             NoeMazaya = ComboBox4.SelectedIndex
