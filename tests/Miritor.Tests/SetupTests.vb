@@ -169,6 +169,52 @@ Partial Public Class PayrollTests
         Assert.Equal(organisation, rows.Rows(0)("name_sazeman").ToString().Trim())
     End Sub
 
+    ' "معرفی تعهدات کارفرما": a commitment is saved for every council the company registered, and
+    ' renamed with Edit and Save it is renamed in every one of them.
+    <Fact>
+    Public Sub EmployerCommitmentIsRenamedInEveryCouncil()
+        Dim other As String = "9904"
+        Dim branch As String = "شعبه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim organisation As String = "سازمان " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name As String = "بیمه سهم کارفرما " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim renamed As String = name & " اصلاح"
+        Dim saved As String() = Nothing
+        Dim councils As String() = Nothing
+        Session()
+        Query("insert into dehyari(code_a,code_sh,code_b,code_da,code_dy,name_dy,sabt) values('0','0','0','0',@p0,N'دهیاری چهارم',1)", other)
+        Try
+            ' Every registered council of the company, the test's second one among them.
+            councils = Query("select code_dy from dehyari where sabt='1'").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).OrderBy(Function(c) c).ToArray()
+            Payroll(OrganisationWithBranch(branch, organisation, "هیچکدام"),
+                    Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیتعهداتکارفرماToolStripMenuItem")),
+                    Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f)
+                                                                       Tab(f, "TabControl2", "TabItem1")
+                                                                       Click(f, "NewToolStripButton")
+                                                                       Field(Of Control)(f, "TextBox2").Text = name
+                                                                       Field(Of ComboBox)(f, "ComboBox6").SelectedIndex = 0
+                                                                       Press(f, "TextBoxX3", Keys.F1)
+                                                                   End Sub),
+                    Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) Pick(picker, "701001")),
+                    Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f) Press(f, "TextBoxX9", Keys.F1)),
+                    Window(Of F1_Frm_Sazeman)(Sub(picker) Pick(picker, branch)),
+                    Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f)
+                                                                       Click(f, "SaveToolStripButton")
+                                                                       saved = Query("select code_dy from p_av_moarefi_taahodat where name_taahodat=@p0 order by code_dy", name).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray()
+                                                                       Tab(f, "TabControl2", "TabItem1")
+                                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, name)
+                                                                       Click(f, "editToolStripButton")
+                                                                       Field(Of Control)(f, "TextBox2").Text = renamed
+                                                                       Click(f, "SaveToolStripButton")
+                                                                       f.Close()
+                                                                   End Sub))
+        Finally
+            Query("delete from dehyari where code_dy=@p0", other)
+        End Try
+        Assert.Contains(other, councils)
+        Assert.Equal(councils, saved)
+        Assert.Equal(councils, Query("select code_dy from p_av_moarefi_taahodat where name_taahodat=@p0 order by code_dy", renamed).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString().Trim()).ToArray())
+    End Sub
+
     ' "معرفی ذخیره سنوات": the severance reserve's account picked with F1 from the council's chart
     ' is saved with the account's codes; the window's list shows the item with its account, and
     ' the item chosen there is renamed with Edit and Save, its account kept. A second council of
