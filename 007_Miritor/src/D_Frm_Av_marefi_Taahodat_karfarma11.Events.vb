@@ -130,7 +130,7 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
     ''' <summary>F1 in edit mode opens the account picker for the employment type's accounts.</summary>
     Private Sub DataGridView3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView3.KeyUp
         If e.KeyCode = Keys.Escape Then Exit Sub
-        If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled And SaveToolStripButton.Visible Then
+        If e.KeyCode = Keys.F1 And SaveToolStripButton.Enabled And SaveToolStripButton.Visible And DataGridView3.CurrentRow IsNot Nothing Then
             dt = objDbfunctions.FunQry("SELECT code_estekhdam FROM p_estekhdam where code_estekhdam ='" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "کد استخدام فوق توسط کاربر دیگری حذف شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
