@@ -49,11 +49,13 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         ' sort numbers.
         dtv = objDbfunctions.FunQry("SELECT name_taahodat, noe_taahodat,code_sazeman,'' as code_h,'' as name_h,sort,code_g,code_k,code_m,code_t,code_t2,code_v1, code_v2,  code_m1,   code_m2, code_m3  from p_av_moarefi_taahodat where code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'  " & s1 & strsal & " ORDER BY sort ", ClsFunction.DataType.DataTable)
         If dtv.Rows.Count > 0 Then
+            Dim lookupError As String = ""
             For i As Integer = 0 To dtv.Rows.Count - 1
                 ' Reset per row so one row's values never carry into the next.
                 code_h = "" : name_h = ""
-                ' A failing lookup is swallowed. The row keeps whatever code and name were built
-                ' before the failure.
+                ' A failed query is reported after the loop; a commitment with no account finds
+                ' no row (Nothing) and is left without code and name. The row keeps whatever code
+                ' and name were built before the failure.
                 Try
                     ' Val turns each stored account part into a number, so "05" is matched as '5'.
                     ' The lookup is also limited to the current fiscal year id_salmali.
@@ -66,11 +68,16 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
                         name_h = name_h & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(dtv.Rows(i).Item("code_v1").ToString) & "' and code_m='" & Val(dtv.Rows(i).Item("code_v2").ToString) & "' and code_m1='" & Val(dtv.Rows(i).Item("code_m1").ToString) & "' and code_m2='" & Val(dtv.Rows(i).Item("code_m2").ToString) & "' and code_m3='" & Val(dtv.Rows(i).Item("code_m3").ToString) & "' and  salmali='" & set_data.id_salmali & "' and  code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'   ", ClsFunction.DataType.String)
                     End If
 
+                Catch ex As SqlClient.SqlException
+                    lookupError = ex.Message
                 Catch ex As Exception
                 End Try
                 dtv.Rows(i).Item("code_h") = code_h
                 dtv.Rows(i).Item("name_h") = name_h
             Next
+            If lookupError <> "" Then
+                Pmsgbox.ShowMessage(1, lookupError, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            End If
         End If
         ' Only the designer columns are shown, bound by position. Columns 0 to 10 must stay in
         ' this order, or values land under the wrong headers.
