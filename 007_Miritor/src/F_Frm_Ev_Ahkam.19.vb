@@ -31,7 +31,7 @@ Partial Public Class F_Frm_Ev_Ahkam
                                              & " shoro<='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' " _
                                       & "      and code_a='" & code_a & "' " _
                                              & " and code_sh='" & set_data.code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' " _
-                                             & " and  payan<='" & Trim(Mid(DateSodor, 1, 4)) & "/12/30' )", DataType.DataTable)
+                                             & " and  payan>='" & Trim(Mid(DateSodor, 1, 4)) & "/" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Mid(DateSodor, 6, 2)) & "/01' )", DataType.DataTable)
 
 
         If Datesatr.Rows.Count > 0 Then
