@@ -390,5 +390,11 @@ Partial Public Class F_Frm_Ev_Ahkam
             Form_gozaresh.CrystalReportViewer1.ReportSource = elam
         End If
         Form_gozaresh.ShowDialog()
+        Dim shownRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Form_gozaresh.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        If shownRpt IsNot Nothing Then
+            shownRpt.Close()
+            shownRpt.Dispose()
+        End If
     End Sub
 End Class
