@@ -481,6 +481,12 @@ Partial Public Class F_Frm_Ev_Ahkam
         ' This blocks until the viewer closes. The type-3 path returned before reaching this
         ' point.
         Form_gozaresh.ShowDialog()
+        Dim shownRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Form_gozaresh.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        If shownRpt IsNot Nothing Then
+            shownRpt.Close()
+            shownRpt.Dispose()
+        End If
     End Sub
 
     ''' <summary>
