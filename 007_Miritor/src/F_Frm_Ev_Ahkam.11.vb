@@ -469,6 +469,9 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rep.Close()
+            rep.Dispose()
 
         Catch ex As Exception
             Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
