@@ -346,6 +346,9 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = rp
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            rp.Close()
+            rp.Dispose()
         End If
     End Sub
 
