@@ -384,6 +384,9 @@ Partial Class F_Frm_Ev_Ahkam
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = repttt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            repttt.Close()
+            repttt.Dispose()
         ElseIf tedad_deh < 2 Then
             reptt = New rep_hokmCA
             rep_set.seting(reptt)
@@ -449,6 +452,9 @@ Partial Class F_Frm_Ev_Ahkam
             reptt.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
             Form_gozaresh.CrystalReportViewer1.ReportSource = reptt
             Form_gozaresh.ShowDialog()
+            Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+            reptt.Close()
+            reptt.Dispose()
         End If
     End Sub
 
