@@ -477,6 +477,9 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
+        Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
+        rep.Close()
+        rep.Dispose()
 
 
     End Sub
