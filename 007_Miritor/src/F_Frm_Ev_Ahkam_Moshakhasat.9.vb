@@ -226,7 +226,7 @@ Partial Public Class F_Frm_Ev_Ahkam_Moshakhasat
         If dt.Rows.Count > 0 Then
 
             Dim i_old As Integer = Val(dt.Rows(0).Item(1).ToString)
-            dt = objDbfunctions.FunQry("SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & Replace(Trim(dt.Rows(0).Item(0).ToString), "'", "''") & "' and vaziat=N'پایان خدمت'  ", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry("SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & Replace(Trim(dt.Rows(0).Item(0).ToString), "'", "''") & "' and vaziat=N'پایان خدمت'       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Dim y_date As String = ""
                 Dim d_moArr As Date
