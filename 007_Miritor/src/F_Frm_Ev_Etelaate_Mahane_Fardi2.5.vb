@@ -128,11 +128,13 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
             ' are skipped, but date_t still advances.
             dt = objDbfunctions.FunQry(" select magdar from p_M_Mohasebe_Hogog where  sal_jari=" & Mid(date_t, 1, 4) & " and mah_jari=" & Val(Mid(date_t, 6, 2)) & " and code_p='" & Trim(t6.Text).Replace("'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'     ", DataType.DataTable)
             If dt.Rows.Count >= 1 Then
-                ' A failure here is ignored, and the month is still recalculated and saved below.
+                ' A failure here is shown and ends the recalculation, so no month is saved from
+                ' stale state.
                 Try
                     G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Mid(date_t, 1, 4), Val(Mid(date_t, 6, 2)).ToString, Val(t1.Text), Trim(t6.Text))
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(t6.Text), Trim(t7.Text), Mid(date_t, 1, 4), Val(Mid(date_t, 6, 2)).ToString, Val(t1.Text), olaviat)
