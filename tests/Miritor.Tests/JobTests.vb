@@ -189,6 +189,41 @@ Partial Public Class PayrollTests
         Assert.Equal({"حکم استخدام " & Year & "/01/01 " & paid.TypeName}, shown.ToArray())
     End Sub
 
+    ' "حکم کارگزینی": a person's hiring decree and a later decree, from Farvardin 1, while another
+    ' council defines a decree type of the hiring decree's title with the given status (vaziat);
+    ' gives the person's code.
+    Private Shared Function DecreesBesideAnotherCouncilsType(ByVal vaziat As String) As String
+        Dim paid As PaidStaff = PaidPerson()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim hiring As String = "استخدام " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim raise As String = "افزایش " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Query("insert into p_Ev_Anvae_Hokm(anvan,noe,zaman,vaziat,code_a,code_sh,code_b,code_da,code_dy) values(@p0,N'غیر حقوق',N'در حین خدمت',@p1,'0','0','0','0','9902')", hiring, vaziat)
+        Payroll(Person(code, "سارا", "نوری"),
+                DecreeType(hiring),
+                DecreeFrom(code, hiring, code & "1", paid, Year & "/01/01", 30000000D),
+                DecreeType(raise),
+                DecreeFrom(code, raise, code & "2", paid, Year & "/02/01", 31000000D))
+        Return code
+    End Function
+
+    ' The decree after one whose title another council gives a leave type is saved: here that
+    ' type is no leave, so no return from leave is asked for.
+    <Fact>
+    Public Sub DecreeAfterATitleThatIsALeaveElsewhereIsSaved()
+        Dim code As String = DecreesBesideAnotherCouncilsType("مرخصی بدون حقوق")
+        Assert.True(Query("select sh_hokm from p_Ev_Ahkam_Moshakhasat where sh_hokm=@p0 and code_dy=@p1", code & "2", Scope).Rows.Count = 1, String.Join(" / ", Shown))
+    End Sub
+
+    ' A later decree leaves the earlier one open when another council gives its title an
+    ' end-of-service type: here that type does not end service.
+    <Fact>
+    Public Sub EarlierDecreeStaysOpenWhenItsTitleEndsServiceElsewhere()
+        Dim code As String = DecreesBesideAnotherCouncilsType("پایان خدمت")
+        Dim rows As DataTable = Query("select date_atabar from p_Ev_Ahkam_Moshakhasat where sh_hokm=@p0 and code_dy=@p1", code & "1", Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal("", Trim(rows.Rows(0)("date_atabar") & ""))
+    End Sub
+
     ' "سند حقوق": the Farvardin voucher of a person paid below the tax threshold, once their payable
     ' account is chosen ("اطلاعات پرسنل", حساب), is loaded (بارگذاری) and issued as a new voucher:
     ' it debits the wages with the pay and credits the person's account with it, and "اسناد صادر
