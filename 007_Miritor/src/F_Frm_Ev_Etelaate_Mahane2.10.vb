@@ -160,6 +160,10 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             If TDeh.Text <> "" Then
 
                 dt = objDbfunctions.FunQry("select noe_atf from sanad2 where noe_atf = '" & noe_atf.Replace("'", "''") & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ")
+                If dt.Rows.Count > 0 And set_data.BSH = 0 Then
+                    ShowMessage(1, "برای ماه فوق سند ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
+                    Exit Sub
+                End If
 
             Else
                 dt = objDbfunctions.FunQry("select DISTINCT  noe_atf,(select name_dy from dehyari where a.code_dy=code_dy and a.code_da=code_da and a.code_b=code_b and a.code_sh=code_sh and a.code_a=code_a) as n  from sanad2 as a where noe_atf = '" & noe_atf.Replace("'", "''") & "'   ")
