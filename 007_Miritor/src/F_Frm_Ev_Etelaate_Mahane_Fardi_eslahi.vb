@@ -81,7 +81,7 @@ Partial Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
     Dim count_mah As Integer
     Dim sh_hokm As String
     Dim olaviat As Integer
-    Dim magdar_alalhasab, magdar_pay_alalhasab As Integer
+    Dim magdar_alalhasab, magdar_pay_alalhasab As Long
     Dim noe_pay_alalhasab As Boolean
     Dim edit_mode As Boolean = False
     Dim code_p As String
