@@ -17,7 +17,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Case Is < 7
                 s = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/31")
             Case 12
-                s = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/29")
+                s = DateFunction.date_rooz(Trim(sal.ToString), Trim(mah.ToString), "")
             Case Else
                 s = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/30")
         End Select
