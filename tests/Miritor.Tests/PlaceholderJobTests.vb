@@ -53,6 +53,41 @@ Partial Public Class PayrollTests
         Assert.Equal(17D, CDec(days(2).Rows.Cast(Of DataRow).Single()("magdar")))
     End Sub
 
+    ' "ورود اطلاعات ماهانه گروهی": with the council's normal work item (کارکرد عادی, "معرفی کارکرد")
+    ' given properties for a new employment type, the normal work days typed in Farvardin for a
+    ' person hired under a decree of that type are saved with the item's hidden code.
+    <Fact>
+    Public Sub NormalWorkDaysAreSavedWithTheWorkItemsCode()
+        Session()
+        Dim code As String = CStr(New Random().Next(100000, 999999))
+        Dim typeName As String = "پیمانی " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim title As String = "حکم " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim type As Integer
+        Dim typeCode As Func(Of Integer) = Function() type
+        Dim basePay As String = "پایه " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim decreeStages As Stage() = Decree(code, title, typeCode, typeName, 0D)
+        decreeStages(3) = Window(Of F_Frm_Ev_Ahkam_Hogog)(Sub(f)
+                                                            TypeInto(Field(Of DataGridView)(f, "DataGridView1"), basePay, 1, "20000000")
+                                                            Click(f, "ToolStripButton8")
+                                                        End Sub)
+        Payroll(EmploymentType(typeName),
+                Window(Of Frm_Main_payroll)(Sub(m) type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", typeName)),
+                EarningFor(basePay, "حکمی", typeCode),
+                WorkItem("کارکرد عادی", typeCode),
+                Person(code, "علی", "رضایی"),
+                DecreeType(title),
+                decreeStages,
+                MonthlyInput(typeCode, 1, code, Sub(f, grid, row)
+                                                 TypeInto(grid, row, "k8", "25")
+                                                 f.Close()
+                                             End Sub))
+        Dim item As DataTable = Query("select code_makhfi from p_av_karkard_khososiat where name_karkard=N'کارکرد عادی' and code_estekhdam=@p0 and code_dy=@p1", type, Scope)
+        Dim saved As DataTable = Query("select magdar,code_makhfi from p_Ev_Etelaate_Mahane where code_p=@p0 and code_dy=@p1 and sal_jari=@p2 and mah_jari=1 and name=N'کارکرد عادی _ روز'", code, Scope, Year)
+        Assert.True(item.Rows.Count = 1 AndAlso saved.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal(25D, CDec(saved.Rows(0)("magdar")))
+        Assert.Equal(CInt(item.Rows(0)("code_makhfi")), CInt(Val(saved.Rows(0)("code_makhfi") & "")))
+    End Sub
+
     ' "لیست حقوق شخص" (side bar), F1 on its item: the picker lists the earnings of the person's pay
     ' in the year, and the one chosen is the report's item.
     <Fact>
