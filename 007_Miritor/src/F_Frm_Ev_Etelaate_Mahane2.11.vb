@@ -17,7 +17,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             Case Is < 7
                 akharMah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/31")
             Case 12
-                akharMah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/29")
+                akharMah = DateFunction.date_rooz(Trim(sal.ToString), Trim(mah.ToString), "")
             Case Else
                 akharMah = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/30")
         End Select
