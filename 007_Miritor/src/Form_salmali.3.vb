@@ -549,7 +549,7 @@ Partial Public Class Form_salmali
                         Dim cmd_ekhtina_pishfarzm As New SqlClient.SqlCommand
                         cmd_ekhtina_pishfarzm.Connection = ClsFunction.setcon()
                         cmd_ekhtina_pishfarzm.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                        cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@salmali", 1)
+                        cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@r", 2)
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@code_h", "")
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@name_h", "موجودی کالای اول دوره")
@@ -567,7 +567,7 @@ Partial Public Class Form_salmali
                         Dim cmd_ekhtina_pishfarzm1 As New SqlClient.SqlCommand
                         cmd_ekhtina_pishfarzm1.Connection = ClsFunction.setcon()
                         cmd_ekhtina_pishfarzm1.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                        cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@salmali", 1)
+                        cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@r", 1)
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@code_h", "")
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@name_h", "موجودی کالای پایان دوره")
