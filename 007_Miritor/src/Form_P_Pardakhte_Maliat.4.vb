@@ -38,8 +38,8 @@ Partial Public Class Form_P_Pardakhte_Maliat
         Dim dt As DataTable = objDbfunctions.FunQry(" select sum(magdar) from p_M_Mohasebe_HogogShowKoliFuShow  where  sal_jari='" & c1.Text.Trim.Replace("'", "''") & "' and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(c2.SelectedIndex + 1).ToString & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   and    (name_amalkar=N'مالیات' or name_amalkar=N'مالیات - معافیت کارکنان')  ", ClsFunction.DataType.DataTable)
         Dim dteydi As New DataTable
         ' SUM always returns one row. With no saved bonus headers (sabt = '1') the value is NULL,
-        ' and Val turns it into 0.
-        dteydi = objDbfunctions.FunQry("select sum(Maliayat) from p_M_Mohasebe_Eydi  where Id In (select Id from p_M_Mohasebe_EydiSarbarg  where  sal_jari='" & c1.Text.Trim.Replace("'", "''") & "' and mah_jari='" & (c2.SelectedIndex + 1) & "' and sabt ='1')", ClsFunction.DataType.DataTable)
+        ' and Val turns it into 0. Only the bonus rows of this unit's staff are summed.
+        dteydi = objDbfunctions.FunQry("select sum(Maliayat) from p_M_Mohasebe_Eydi  where Id In (select Id from p_M_Mohasebe_EydiSarbarg  where  sal_jari='" & c1.Text.Trim.Replace("'", "''") & "' and mah_jari='" & (c2.SelectedIndex + 1) & "' and sabt ='1') and code_p in (select code_p from p_etlate_persnel where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "')", ClsFunction.DataType.DataTable)
         Dim maliate_eydi As Double = 0
         If dteydi.Rows.Count > 0 Then
             maliate_eydi = Val(dteydi.Rows(0).Item(0).ToString)
