@@ -547,7 +547,7 @@ Partial Public Class Form_salmali
                 ' coded branch.
                 cmd_FIRST_12_.Connection = ClsFunction.setcon()
                 cmd_FIRST_12_.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_12_.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_12_.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_12_.Parameters.AddWithValue("@r", 2)
                 cmd_FIRST_12_.Parameters.AddWithValue("@code_h", "")
                 cmd_FIRST_12_.Parameters.AddWithValue("@name_h", "مازاد درآمد بر هزینه پایان دوره")
@@ -570,7 +570,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_1 As New SqlClient.SqlCommand
                 cmd_FIRST_1.Connection = ClsFunction.setcon()
                 cmd_FIRST_1.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_1.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_1.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_1.Parameters.AddWithValue("@r", 1)
                 cmd_FIRST_1.Parameters.AddWithValue("@code_h", "")
                 cmd_FIRST_1.Parameters.AddWithValue("@name_h", "مازاد درآمد بر هزینه اول دوره")
@@ -591,7 +591,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_3_ As New SqlClient.SqlCommand
                 cmd_FIRST_3_.Connection = ClsFunction.setcon()
                 cmd_FIRST_3_.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_3_.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_3_.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_3_.Parameters.AddWithValue("@r", 3)
                 cmd_FIRST_3_.Parameters.AddWithValue("@code_h", "815001")
                 cmd_FIRST_3_.Parameters.AddWithValue("@name_h", "اسناد دریافتنی نزد صندوق")
@@ -611,7 +611,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_4_ As New SqlClient.SqlCommand
                 cmd_FIRST_4_.Connection = ClsFunction.setcon()
                 cmd_FIRST_4_.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_4_.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_4_.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_4_.Parameters.AddWithValue("@r", 4)
                 cmd_FIRST_4_.Parameters.AddWithValue("@code_h", "816001")
                 cmd_FIRST_4_.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی نزد صندوق")
@@ -629,7 +629,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_5 As New SqlClient.SqlCommand
                 cmd_FIRST_5.Connection = ClsFunction.setcon()
                 cmd_FIRST_5.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_5.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_5.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_5.Parameters.AddWithValue("@r", 5)
                 cmd_FIRST_5.Parameters.AddWithValue("@code_h", "815002")
                 cmd_FIRST_5.Parameters.AddWithValue("@name_h", "اسناد دریافتنی نزد بانکها")
@@ -647,7 +647,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_6 As New SqlClient.SqlCommand
                 cmd_FIRST_6.Connection = ClsFunction.setcon()
                 cmd_FIRST_6.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_6.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_6.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_6.Parameters.AddWithValue("@r", 6)
                 cmd_FIRST_6.Parameters.AddWithValue("@code_h", "816002")
                 cmd_FIRST_6.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی نزد بانکها")
@@ -665,7 +665,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_7 As New SqlClient.SqlCommand
                 cmd_FIRST_7.Connection = ClsFunction.setcon()
                 cmd_FIRST_7.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_7.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_7.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_7.Parameters.AddWithValue("@r", 7)
                 cmd_FIRST_7.Parameters.AddWithValue("@code_h", "815003")
                 cmd_FIRST_7.Parameters.AddWithValue("@name_h", "اسناد دریافتنی برگشتی")
@@ -683,7 +683,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_8 As New SqlClient.SqlCommand
                 cmd_FIRST_8.Connection = ClsFunction.setcon()
                 cmd_FIRST_8.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_8.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_8.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_8.Parameters.AddWithValue("@r", 8)
                 cmd_FIRST_8.Parameters.AddWithValue("@code_h", "816003")
                 cmd_FIRST_8.Parameters.AddWithValue("@name_h", "طرف اسناد دریافتنی برگشتی")
@@ -701,7 +701,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_9 As New SqlClient.SqlCommand
                 cmd_FIRST_9.Connection = ClsFunction.setcon()
                 cmd_FIRST_9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_9.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_9.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_9.Parameters.AddWithValue("@r", 9)
                 cmd_FIRST_9.Parameters.AddWithValue("@code_h", "111")
                 cmd_FIRST_9.Parameters.AddWithValue("@name_h", "تنخواه گردانها")
@@ -719,7 +719,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_11 As New SqlClient.SqlCommand
                 cmd_FIRST_11.Connection = ClsFunction.setcon()
                 cmd_FIRST_11.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_11.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_11.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_11.Parameters.AddWithValue("@r", 11)
                 cmd_FIRST_11.Parameters.AddWithValue("@code_h", "114")
                 cmd_FIRST_11.Parameters.AddWithValue("@name_h", "علی الحساب")
@@ -737,7 +737,7 @@ Partial Public Class Form_salmali
                 Dim cmd_FIRST_10 As New SqlClient.SqlCommand
                 cmd_FIRST_10.Connection = ClsFunction.setcon()
                 cmd_FIRST_10.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                cmd_FIRST_10.Parameters.AddWithValue("@salmali", 1)
+                cmd_FIRST_10.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                 cmd_FIRST_10.Parameters.AddWithValue("@r", 12)
                 cmd_FIRST_10.Parameters.AddWithValue("@code_h", "115")
                 cmd_FIRST_10.Parameters.AddWithValue("@name_h", "پیش پرداخت")
