@@ -96,8 +96,8 @@ Partial Public Class Form_salmali
             ' From here on, type 5 reads the shO templates for ledgers, detail accounts and budget
             ' lines, even though its groups came from the sh table above.
             If NoeMali = 5 Then nofm = "shO "
-            ' This branch copies the chart below group level. The Else at the end covers both
-            ' codeing_p False and type 3. Type 3 never gets ledger accounts, whatever the flag.
+            ' This branch copies the chart below group level. The block after it covers
+            ' codeing_p False, type 3 and type 4. Type 3 never gets ledger accounts, whatever the flag.
             If hasabdari = True And NoeMali <> 3 Then
                 ' Ledgers are read in group, then ledger order. The sub-ledger and detail
                 ' templates below are read in whatever order the server returns.
@@ -153,7 +153,7 @@ Partial Public Class Form_salmali
                     Next
                 End If
                 ' Type 4 stops after sub-ledgers. It gets no detail accounts, no budget shares, no
-                ' budget lines and no pish_farz rows in this branch.
+                ' budget lines and no pish_farz rows in this branch; the block after it writes them.
                 If NoeMali <> 4 Then
                     dtab_g = objDbfunctions.FunQry("SELECT * from tafsili_hasab_" & nofm & "  ", ClsFunction.DataType.DataTable)
                     If dtab_g.Rows.Count > 0 Then
@@ -479,10 +479,9 @@ Partial Public Class Form_salmali
 
                     Dim cmd_ekhtina_pishfarz9 As New SqlClient.SqlCommand
                     cmd_ekhtina_pishfarz9.Connection = ClsFunction.setcon()
-                    ' The bank default lists no administration columns. It is stored with whatever
-                    ' the table gives code_a through code_dy when they are left out, not with this
-                    ' administration's codes.
-                    cmd_ekhtina_pishfarz9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t)"
+                    ' The bank default is stored with this administration's codes, like the other
+                    ' slots.
+                    cmd_ekhtina_pishfarz9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@r", 9)
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_h", "111002")
@@ -491,11 +490,17 @@ Partial Public Class Form_salmali
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_k", 11)
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_m", 2)
                     cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_t", 0)
+                    cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_a", code_a)
+                    cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_sh", code_sh)
+                    cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_b", code_b)
+                    cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_da", code_da)
+                    cmd_ekhtina_pishfarz9.Parameters.AddWithValue("@code_dy", code_dy)
                     cmd_ekhtina_pishfarz9.ExecuteNonQuery()
 
-
-                Else
-                    ' This branch is reached when codeing_p is False, or when the type is 3. Only
+                End If
+            End If
+            If Not (hasabdari = True And NoeMali <> 3 And NoeMali <> 4) Then
+                    ' This block runs when codeing_p is False, or when the type is 3 or 4. Only
                     ' the default accounts are written here and no chart rows are copied.
                     If NoeMali = 4 Then
                         ' Type 4 gets two defaults: slot 1 is current-year profit 503001 (5, 3, 1)
@@ -542,7 +547,7 @@ Partial Public Class Form_salmali
                         Dim cmd_ekhtina_pishfarzm As New SqlClient.SqlCommand
                         cmd_ekhtina_pishfarzm.Connection = ClsFunction.setcon()
                         cmd_ekhtina_pishfarzm.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                        cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@salmali", 1)
+                        cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@r", 2)
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@code_h", "")
                         cmd_ekhtina_pishfarzm.Parameters.AddWithValue("@name_h", "موجودی کالای اول دوره")
@@ -560,7 +565,7 @@ Partial Public Class Form_salmali
                         Dim cmd_ekhtina_pishfarzm1 As New SqlClient.SqlCommand
                         cmd_ekhtina_pishfarzm1.Connection = ClsFunction.setcon()
                         cmd_ekhtina_pishfarzm1.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
-                        cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@salmali", 1)
+                        cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@r", 1)
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@code_h", "")
                         cmd_ekhtina_pishfarzm1.Parameters.AddWithValue("@name_h", "موجودی کالای پایان دوره")
@@ -612,10 +617,10 @@ Partial Public Class Form_salmali
                         cmd_ekhtina_pishfarzm3.ExecuteNonQuery()
 
 
-                        ' As with slot 9 above, this row lists no administration columns.
+                        ' Like slot 9 above, this row is stored with this administration's codes.
                         Dim cmd_ekhtina_pishfarzm9 As New SqlClient.SqlCommand
                         cmd_ekhtina_pishfarzm9.Connection = ClsFunction.setcon()
-                        cmd_ekhtina_pishfarzm9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t)"
+                        cmd_ekhtina_pishfarzm9.CommandText = "insert into pish_farz (salmali,r,code_h,name_h,code_g,code_k,code_m,code_t,code_a,code_sh,code_b,code_da,code_dy)values(@salmali,@r,@code_h,@name_h,@code_g,@code_k,@code_m,@code_t,@code_a,@code_sh,@code_b,@code_da,@code_dy)"
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@salmali", Trim(TextBoxX1.Text))
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@r", 9)
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_h", "")
@@ -624,10 +629,14 @@ Partial Public Class Form_salmali
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_k", 0)
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_m", 0)
                         cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_t", 0)
+                        cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_a", code_a)
+                        cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_sh", code_sh)
+                        cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_b", code_b)
+                        cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_da", code_da)
+                        cmd_ekhtina_pishfarzm9.Parameters.AddWithValue("@code_dy", code_dy)
                         cmd_ekhtina_pishfarzm9.ExecuteNonQuery()
 
                     End If
-                End If
             End If
         End If
     End Sub
