@@ -80,6 +80,44 @@ Partial Public Class PayrollTests
         Assert.Equal("~3~=>~1", rows.Rows(0)(0).ToString().Trim())
     End Sub
 
+    ' "خصوصیات عوامل حقوقی": an earning's account for an employment type changed in the account
+    ' column (F1) of the earnings' list, the account picked on the tab the picker opens on (جستجوی
+    ' ریز): the earning of that type is booked to the picked account.
+    <Fact>
+    Public Sub EarningAccountIsChangedInTheItemsProperties()
+        Session()
+        Dim type As String = "کارمند " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim code As Integer
+        Payroll(EmploymentType(type),
+                Window(Of Frm_Main_payroll)(Sub(m) code = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", type)),
+                EarningFor(name, "حکمی", Function() code),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "خصوصیاتعواملحقوقیToolStripMenuItem")),
+                Window(Of Frm_KososoiyatAvamel)(Sub(f)
+                                                    Field(Of ComboBox)(f, "Combobox_fensaro1").SelectedIndex = 1
+                                                    Field(Of Control)(f, "te1").Text = CStr(code)
+                                                    Field(Of Control)(f, "t1").Text = CStr(Year)
+                                                    Click(f, "EditToolStripButton")
+                                                    Dim grid As Object = Field(Of DataGridView)(f, "DataGridView1")
+                                                    Dim row As DataGridViewRow = CType(grid, DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Trim(c.Value & "") = name))
+                                                    For Each cell As DataGridViewCell In row.Cells
+                                                        If cell.Visible Then
+                                                            CType(grid, DataGridView).CurrentCell = cell
+                                                            If grid.CurrentColumn.Index = 17 Then Exit For
+                                                        End If
+                                                    Next
+                                                    Invoke(f, "DataGridView1_KeyDown1", grid, New KeyEventArgs(Keys.F1))
+                                                End Sub),
+                Window(Of Form_entakhab_hasab_asli_vabaste12)(Sub(picker) PickAccount(picker, "301001")),
+                Window(Of Frm_KososoiyatAvamel)(Sub(f)
+                                                    Click(f, "SaveToolStripButton")
+                                                    f.Close()
+                                                End Sub))
+        Dim rows As DataTable = Query("select code_g,code_k,code_m from p_mazaya_estekhdam_hesab where name_mazaya=@p0 and code_estekhdam=@p1 and code_dy=@p2", name, code, Scope)
+        Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
+        Assert.Equal({3, 1, 1}, {0, 1, 2}.Select(Function(i) CInt(rows.Rows(0)(i))).ToArray())
+    End Sub
+
     ' The monthly calculation (ورود اطلاعات ماهانه گروهی, محاسبه) of a person hired under a decree
     ' (حکم استخدام) in the council's normal tax group: pay from the decree, tax from the tax table
     ' the council's registration made (گروه عادی: nothing up to 27,500,000 a month, 10% above, up
