@@ -668,6 +668,40 @@ Partial Public Class PayrollTests
         Assert.Equal({CStr(Year)}, Query("select sale_sodor from p_av_karkard_khososiat where name_karkard=@p0 and code_estekhdam=@p1 and code_dy=@p2", target, type, Scope).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
     End Sub
 
+    ' "معرفی کارکرد": a work-time item's properties, copied (کپی خصوصیات) from one employment type,
+    ' then copied again on a type that has none (refused), are pasted whole on that type.
+    <Fact>
+    Public Sub RefusedCopyOfWorkItemPropertiesKeepsTheLastCopy()
+        Session()
+        Dim suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6), item As String = "کارکرد " & suffix
+        Dim first As String = "کارگر " & suffix, second As String = "کارمند " & suffix, type As Integer, other As Integer
+        Payroll(EmploymentType(first), EmploymentType(second),
+                Window(Of Frm_Main_payroll)(Sub(m)
+                                                type = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", first)
+                                                other = CodeOf("select code_estekhdam from p_estekhdam where noe_estekhdam=@p0", second)
+                                            End Sub),
+                WorkItem(item, Function() type),
+                Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
+                Window(Of D_Frm_Av_Marefi_karkard)(Sub(f)
+                                                       Dim types As DataGridView = Field(Of DataGridView)(f, "DataGridView3")
+                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView2"), 0, item)
+                                                       Tab(f, "TabControl2", "TabItem3")
+                                                       ClickRow(types, 0, CStr(type))
+                                                       Tab(f, "TabControl2", "TabItem4")
+                                                       ClickRow(Field(Of DataGridView)(f, "DataGridView4"), 0, CStr(Year))
+                                                       Click(f, "ToolStripMenuItem2")
+                                                       Tab(f, "TabControl2", "TabItem3")
+                                                       ClickRow(types, 0, CStr(other))
+                                                       Tab(f, "TabControl2", "TabItem4")
+                                                       Click(f, "ToolStripMenuItem2")
+                                                       Tab(f, "TabControl2", "TabItem3")
+                                                       types.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(0).Value & "") = CStr(other)).Cells(3).Value = True
+                                                       Click(f, "جایگذاریخصوصیاتToolStripMenuItem")
+                                                       f.Close()
+                                                   End Sub))
+        Assert.Equal({CStr(Year)}, Query("select sale_sodor from p_av_karkard_khososiat where name_karkard=@p0 and code_estekhdam=@p1 and code_dy=@p2", item, other, Scope).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
+    End Sub
+
     ' "اطلاعات بیمه", tab تامین اجتماعی: the minimum and maximum pay from a date on are saved.
     <Fact>
     Public Sub SocialSecurityPayLimitsAreSaved()
