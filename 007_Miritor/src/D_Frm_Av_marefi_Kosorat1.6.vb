@@ -145,7 +145,7 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
 
     Private Sub Form_Av_Marefi_kosorat_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim dtkhos As New DataTable
-        dtkhos = objDbfunctions.FunQry("select name_kosorat ,code_estekhdam from p_av_kosorat_khososiat where sale_sodor='0' or mahe_sodor='0' ", ClsFunction.DataType.DataTable)
+        dtkhos = objDbfunctions.FunQry("select name_kosorat ,code_estekhdam from p_av_kosorat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         If dtkhos.Rows.Count > 0 Then
             Dim s22 As String = ""
             Dim index As Integer = 0
@@ -160,8 +160,8 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
             If s22 <> "" Then
                 If Pmsgbox.ShowMessage(1, "برای  کسورات _ " & s22 & " خصوصیات ثبت نشده است آیا می خواهید خذف شوند ؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then e.Cancel = True : Exit Sub
             End If
-            objDbfunctions.FunQry("delete from p_avkosorat_mohasebat where (name_kosorat+'/'+ cast(code_khososiat as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50))) in(select  (name_kosorat+'/'+ cast(code_makhfi as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))  from p_av_kosorat_khososiat where sale_sodor='0' or mahe_sodor='0' and  p_avkosorat_mohasebat.name_kosorat=name_kosorat and p_avkosorat_mohasebat.code_estekhdam=code_estekhdam) ", ClsFunction.DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_av_kosorat_khososiat where sale_sodor='0' or mahe_sodor='0' ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_avkosorat_mohasebat where (name_kosorat+'/'+ cast(code_khososiat as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50))) in(select  (name_kosorat+'/'+ cast(code_makhfi as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))  from p_av_kosorat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and  p_avkosorat_mohasebat.name_kosorat=name_kosorat and p_avkosorat_mohasebat.code_estekhdam=code_estekhdam) and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_av_kosorat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
         If Trim(TextBox2.Tag) = "" Then Exit Sub
         Dim s As String = ""
