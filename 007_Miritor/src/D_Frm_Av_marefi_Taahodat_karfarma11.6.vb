@@ -175,9 +175,9 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
     Private Sub Form_Av_Marefi_taahodat_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Dim dt As New DataTable
-        ' This checks detail rows of every obligation, not just the open one, and ignores the
-        ' company codes. A '0' year or month counts as having no details.
-        dt = objDbfunctions.FunQry("select name_taahodat ,code_estekhdam from p_av_taahodat_khososiat where sale_sodor='0' or mahe_sodor='0' ", DataType.DataTable)
+        ' This checks detail rows of every obligation of the current codes, not just the open
+        ' one. A '0' year or month counts as having no details.
+        dt = objDbfunctions.FunQry("select name_taahodat ,code_estekhdam from p_av_taahodat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Dim s As String = ""
             Dim c As Integer = 0
@@ -195,8 +195,8 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
             ' The dependent calculation rows go first, because their match reads
             ' p_av_taahodat_khososiat, which the next statement empties. Keys are compared as
             ' name/code/type joined with '/', with code_khososiat matched against code_makhfi.
-            objDbfunctions.FunQry("delete from p_avtaahodat_mohasebat where (name_taahodat+'/'+ cast(code_khososiat as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50))) in(select  (name_taahodat+'/'+ cast(code_makhfi as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))  from p_av_taahodat_khososiat where sale_sodor='0' or mahe_sodor='0' and  p_avtaahodat_mohasebat.name_taahodat=name_taahodat and p_avtaahodat_mohasebat.code_estekhdam=code_estekhdam) ", DataType.DataTable)
-            objDbfunctions.FunQry("delete from p_av_taahodat_khososiat where sale_sodor='0' or mahe_sodor='0' ", DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_avtaahodat_mohasebat where (name_taahodat+'/'+ cast(code_khososiat as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50))) in(select  (name_taahodat+'/'+ cast(code_makhfi as nvarchar(50))+ '/'+ cast(code_estekhdam as nvarchar(50)))  from p_av_taahodat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and  p_avtaahodat_mohasebat.name_taahodat=name_taahodat and p_avtaahodat_mohasebat.code_estekhdam=code_estekhdam) and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' ", DataType.DataTable)
+            objDbfunctions.FunQry("delete from p_av_taahodat_khososiat where (sale_sodor='0' or mahe_sodor='0') and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' ", DataType.DataTable)
         End If
         ' An empty Tag means no obligation was opened, so there is nothing to check or unlock.
         If Trim(TextBox2.Tag) = "" Then
