@@ -612,6 +612,21 @@ Partial Public Class PayrollTests
         End Try
     End Sub
 
+    ' "معرفی تعهدات کارفرما", opened and closed: the properties another council left unfinished
+    ' (issue year 0) stay; closing clears only the council's own.
+    <Fact>
+    Public Sub ClosingTheEmployerCommitmentsKeepsAnotherCouncilsUnfinishedProperties()
+        Session()
+        Dim name As String = "تعهد " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9907"
+        Query("insert into p_av_taahodat_khososiat(name_taahodat,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیتعهداتکارفرماToolStripMenuItem")),
+                    Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f) f.Close()))
+            Assert.Equal(1, Query("select name_taahodat from p_av_taahodat_khososiat where name_taahodat=@p0 and code_dy=@p1", name, other).Rows.Count)
+        Finally
+            Query("delete from p_av_taahodat_khososiat where code_dy=@p0", other)
+        End Try
+    End Sub
 
     ' "تاریخ مبنای محاسبه" (ذخیره سنوات): a search of the staff by a code or a name typed
     ' with an apostrophe lists none, and the window goes on.
