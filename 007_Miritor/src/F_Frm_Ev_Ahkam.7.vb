@@ -269,7 +269,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             Catch ex As Exception
             End Try
             report.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
+            If dttahtekelati.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
                 report.SetParameterValue("mahb", dttahtekelati.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
@@ -327,7 +327,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             report.SetParameterValue("shb", udate)
             report.SetParameterValue("dateb", streceivedate)
             report.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
+            If dttahtekelati.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
                 report.SetParameterValue("mahb", dttahtekelati.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
@@ -382,7 +382,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             report.SetParameterValue("shb", udate)
             report.SetParameterValue("dateb", streceivedate)
             report.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
+            If dttahtekelati.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
                 report.SetParameterValue("mahb", dttahtekelati.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
@@ -440,7 +440,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             report.SetParameterValue("shb", udate)
             report.SetParameterValue("dateb", streceivedate)
             report.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
+            If dttahtekelati.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dttahtekelati.Rows(0)(2).ToString.Trim)) = True Then
                 report.SetParameterValue("mahb", dttahtekelati.Rows(0)(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
