@@ -390,7 +390,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             ' mahb is date_atabar when the result of shamsi_to_miliadi.tabdil on it passes IsDate.
             ' Otherwise it is the last day of the issue year: "/12/30" when that passes the same
             ' test, else "/12/29".
-            If IsDate(shamsi_to_miliadi.tabdil(jam.Rows(0).Item(2).ToString.Trim)) Then
+            If jam.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(jam.Rows(0).Item(2).ToString.Trim)) Then
                 rep.SetParameterValue("mahb", jam.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
@@ -462,7 +462,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             rep.SetParameterValue("s9", k7)
 
             rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
-            If IsDate(shamsi_to_miliadi.tabdil(jam.Rows(0).Item(2).ToString.Trim)) Then
+            If jam.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(jam.Rows(0).Item(2).ToString.Trim)) Then
                 rep.SetParameterValue("mahb", jam.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
