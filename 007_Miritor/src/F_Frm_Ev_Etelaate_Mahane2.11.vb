@@ -127,7 +127,8 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                 Try
                     G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Mid(tarikh_ejra, 1, 4), Val(Mid(tarikh_ejra, 6, 2)).ToString, Val(t1.Text), code_p)
                 Catch ex As Exception
-
+                    Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(code_p), Trim(t7.Text), Mid(tarikh_ejra, 1, 4), Val(Mid(tarikh_ejra, 6, 2)).ToString, Val(t1.Text), olaviat)
