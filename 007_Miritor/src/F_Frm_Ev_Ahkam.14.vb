@@ -153,7 +153,6 @@ Partial Public Class F_Frm_Ev_Ahkam
             Dim DateEstekhdam As String = "       "
             Dim DateBazneshastegi As String = "         "
             Dim date_estakhdam_ As String = ""
-            Dim sanavat1 As String = ""
             Dim name_post As String = ""
             Dim name_vahed As String = ""
             dt1 = objDbfunctions.FunQry("SELECT date_ejra,NoeKar,date_atabar, code_estekhdam,TedadDeh,sanavatsal,sanavatmah,sanavatroz,date_estakhdam,name_post,name_vahed  FROM p_Ev_Ahkam_Moshakhasat_show where  code_p=N'" & Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) & "'  and  sh_hokm =N'" & code_Sh & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
@@ -209,24 +208,6 @@ Partial Public Class F_Frm_Ev_Ahkam
                     dt1.Rows(0).Item("sanavatmah") = month
                     dt1.Rows(0).Item("sanavatroz") = day
 
-
-                End If
-
-                If Val(dt1.Rows(0).Item("sanavatsal").ToString) > 0 Then
-
-                    sanavat1 = "سال : " & Val(dt1.Rows(0).Item("sanavatsal").ToString).ToString & " "
-
-                End If
-
-                If Val(dt1.Rows(0).Item("sanavatmah").ToString) > 0 Then
-
-                    sanavat1 = sanavat1 & "ماه : " & Val(dt1.Rows(0).Item("sanavatmah").ToString).ToString & " "
-
-                End If
-
-                If Val(dt1.Rows(0).Item("sanavatroz").ToString) > 0 Then
-
-                    sanavat1 = sanavat1 & "روز : " & Val(dt1.Rows(0).Item("sanavatroz").ToString).ToString
 
                 End If
 
