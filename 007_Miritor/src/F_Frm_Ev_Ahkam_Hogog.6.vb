@@ -51,15 +51,11 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
         dt = objDbfunctions.FunQry("select olaviat FROM p_Ev_Ahkam_Moshakhasat_show where  code_p='" & Replace(Trim(t1.Text), "'", "''") & "' and sh_hokm=N'" & sh_hokm & "'      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and  noe_hokm =N'حقوق'   ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             dt = objDbfunctions.FunQry("SELECT noe,vaziat FROM p_Ev_Anvae_Hokm where anvan =N'" & anvan & "' and (vaziat=N'تغییر نوع بیمه' or vaziat=N'تغییر نوع مالیات')       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", ClsFunction.DataType.DataTable)
-            If dt.Rows.Count < 1 Then
-                objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar & " and code =" & sh_hokm & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-                sabt = True
-                Exit Function
-            End If
         End If
         objDbfunctions.FunQry_sys(" delete from FrmFlag where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar =" & code_karbar & " and code =" & sh_hokm & " and salmali='0' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
         sabt = True
+        If dt.Rows.Count < 1 Then Exit Function
         F_Frm_Ev_Ahkam_Sayer.sh_hokm = sh_hokm
         F_Frm_Ev_Ahkam_Sayer.t1.Text = Trim(t1.Text)
         F_Frm_Ev_Ahkam_Sayer.t2.Text = Trim(t2.Text)
