@@ -9,7 +9,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
     Private Shared Sub MonthRange(ByVal sal As Integer, ByVal mah As Integer, ByRef first As String, ByRef last As String)
         Dim m As String = Format(mah, "00")
         first = sal & "/" & m & "/01"
-        last = sal & "/" & m & "/" & If(mah < 7, "31", If(mah = 12, Strings.Right(DateFunction.date_rooz(CStr(sal), "12", ""), 2), "30"))
+        last = DateFunction.date_rooz(CStr(sal), m, "")
     End Sub
 
     Private Function Motabar(ByVal sal As Integer, ByVal mah As String, ByVal code_estekhdam As Integer) As DataTable
