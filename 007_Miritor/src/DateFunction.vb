@@ -212,7 +212,7 @@ Public Class DateFunction
     Public Shared Function date_rooz(ByVal sal As String, ByVal mah As String, ByVal rooz As String) As String
         If rooz = "" Or rooz = "akharin" Then
             Dim y As Integer = Val(mah)
-            Dim roozx As Integer = rooz_count(y)
+            Dim roozx As Integer
             If y = 12 Then
                 roozx = 29
                 Try
@@ -222,6 +222,8 @@ Public Class DateFunction
                 Catch ex As Exception
 
                 End Try
+            Else
+                roozx = rooz_count(y)
             End If
             rooz = roozx.ToString
         End If
