@@ -95,9 +95,8 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
                 End If
 
-                ' Any SQL error shows its message and returns False, leaving the code box
+                ' Any SQL error returns False without showing a message, leaving the code box
                 ' unchanged so the insert can be retried.
-                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return False
             End Try
 
