@@ -148,15 +148,11 @@ Partial Public Class F_Frm_Ev_Ahkam_Hogog
                                     cmd1.Parameters.AddWithValue("@code_b", code_b)
                                     cmd1.Parameters.AddWithValue("@code_da", code_da)
                                     cmd1.Parameters.AddWithValue("@code_dy", code_dy)
-                                    Try
-                                        cmd1.ExecuteNonQuery()
-                                        ' The new olaviat goes into column 3 only after the insert
-                                        ' succeeds, so a failed insert leaves the row counted as
-                                        ' unsaved and the next paste tries the insert again.
-                                        DataGridView1.Rows(i).Cells(3).Value = max_code1
-                                    Catch ex As Exception
-                                        Throw
-                                    End Try
+                                    cmd1.ExecuteNonQuery()
+                                    ' The new olaviat goes into column 3 only after the insert
+                                    ' succeeds, so a failed insert leaves the row counted as
+                                    ' unsaved and the next paste tries the insert again.
+                                    DataGridView1.Rows(i).Cells(3).Value = max_code1
                                 End If
                             End If
                         Catch ex As Exception

@@ -75,11 +75,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
                         dtMag = objDbfunctions.FunQry(" select magdar from p_M_Mohasebe_Hogog where  sal_jari=" & Mid(date_jari, 1, 4) & " and mah_jari=" & Val(Mid(date_jari, 6, 2)) & " and code_p='" & Trim(code_p) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'     ", ClsFunction.DataType.DataTable)
                         If dtMag.Rows.Count < 1 Then
                         Else
-                            Try
-                                G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), code_p)
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), code_p)
 
                             G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(code_p), Trim(t7.Text), Mid(date_jari, 1, 4), Val(Mid(date_jari, 6, 2)).ToString, Val(t1.Text), olaviat)
                             G_Frm_M_gozaresh_Hogog_M0A.sabt_moavge()

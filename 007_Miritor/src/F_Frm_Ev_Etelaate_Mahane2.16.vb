@@ -314,11 +314,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             cmd.Parameters.AddWithValue("@code_makhfi", CType(Trim(DataGridView1.Columns(j).ToolTipText), String))
             ' A failed insert or update is passed to the outer handler, so db_show and
             ' edit_mode are not set.
-            Try
-                cmd.ExecuteNonQuery()
-            Catch ex As Exception
-                Throw
-            End Try
+            cmd.ExecuteNonQuery()
             db_show = False
             edit_mode = True
         Catch ex As Exception

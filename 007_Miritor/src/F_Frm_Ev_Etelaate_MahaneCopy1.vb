@@ -148,13 +148,7 @@ Public Class F_Frm_Ev_Etelaate_MahaneCopy1
 
                         ' A failing insert or update is passed on to the outer handler, which
                         ' stops the loop and reports the error.
-                        Try
-
-                            cmd1.ExecuteNonQuery()
-
-                        Catch ex As Exception
-                            Throw
-                        End Try
+                        cmd1.ExecuteNonQuery()
 
                     End With
 

@@ -161,13 +161,9 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi_eslahi
                             ' not from t3 and c1.
                             cmd.Parameters.AddWithValue("@sal_moaser", Val(TextboxX_fensaroAll1.Text))
                             cmd.Parameters.AddWithValue("@mah_moaser", Val(Combobox_fensaro1.SelectedIndex) + 1)
-                            Try
-                                ' A failed insert is passed on, and the save stops before
-                                ' anything is registered.
-                                cmd.ExecuteNonQuery()
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            ' A failed insert is passed on, and the save stops before
+                            ' anything is registered.
+                            cmd.ExecuteNonQuery()
 
                         End If
 
