@@ -92,12 +92,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
                             sqlCmd.Parameters.AddWithValue("@code_b", code_b)
                             sqlCmd.Parameters.AddWithValue("@code_da", code_da)
                             sqlCmd.Parameters.AddWithValue("@code_dy", code_dy)
-                            Try
-                                sqlCmd.ExecuteNonQuery()
-                            Catch ex As Exception
-                                Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
-                                Exit Sub
-                            End Try
+                            sqlCmd.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
                         Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
@@ -164,11 +159,6 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane_Fardi2
         G_Frm_M_gozaresh_Hogog_M0A.mohasebe_moavage = False
         Try
             G_Frm_M_gozaresh_Hogog_M0A.frm_lode_aval(Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), Trim(t6.Text))
-        Catch ex As Exception
-            Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, 0)
-            Exit Sub
-        End Try
-        Try
             G_Frm_M_gozaresh_Hogog_M0A.olaviat_hokm = olaviat
             G_Frm_M_gozaresh_Hogog_M0A.frm_lode(Trim(t6.Text), Trim(t7.Text), Trim(t3.Text), (Val(c1.SelectedIndex) + 1).ToString, Val(t1.Text), olaviat)
         Catch ex As Exception
