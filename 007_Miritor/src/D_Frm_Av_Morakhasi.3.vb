@@ -202,7 +202,7 @@ Partial Public Class D_Frm_Av_Morakhasi
 
     ''' <summary>
     ''' Returns True only after a row was inserted or updated. Every validation failure, a No answer
-    ''' and a foreign-key error return False.
+    ''' and a failed save (a foreign-key error reopens the picker) return False.
     ''' </summary>
     Private Function sabt_morakhasi() As Boolean
         sabt_morakhasi = False

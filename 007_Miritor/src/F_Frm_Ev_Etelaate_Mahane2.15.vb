@@ -30,7 +30,7 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
             If set_narmafzar.NoeMali <> 0 Then
                 ' The voucher key is built from the year, month and employee code. With TDeh set,
                 ' the check covers only the current unit. Otherwise it searches every unit and
-                ' lists the dehyari names, but only when BSH is 0.
+                ' lists the dehyari names. Either check stops the save only when BSH is 0.
                 Dim noe_a As String = Trim("shr_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString & "_" & Trim(t1.Text))
                 Dim noe_sph As String = Trim("sph_" & Trim(t3.Text) & "_" & DateFunction.set_mah(c1.SelectedIndex + 1).ToString)
                 If TDeh.Text <> "" Then
