@@ -252,8 +252,7 @@ Partial Public Class F_Frm_Ev_Ahkam
             meyhvareh_ezafeh_kar = Val(dt.Rows(0)(0).ToString)
             If noekar = 1 Then
                 meyhvareh_ezafeh_kar = CInt(meyhvareh_ezafeh_kar / 30 * Math.Round(30 / saat_roz * 4, 2))
-            End If
-            If Not noekar = 0 AndAlso Not noekar = 1 Then
+            ElseIf Not noekar = 0 Then
                 meyhvareh_ezafeh_kar = CInt(meyhvareh_ezafeh_kar / 30 * Math.Round(roz / saat_roz * sa, 2))
             End If
         End If
