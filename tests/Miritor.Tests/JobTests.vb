@@ -564,102 +564,72 @@ Partial Public Class PayrollTests
         Assert.Equal(0, Query("select name_mazaya from p_av_moarefi_mazaya where name_mazaya=@p0 and code_dy=@p1", name, Scope).Rows.Count)
     End Sub
 
-    ' "معرفی کارکرد", opened and closed: the properties another council left unfinished (issue
-    ' year 0) stay; closing clears only the council's own.
+    ' A form of the properties opened from its menu item and closed: the properties another council
+    ' left unfinished (issue year 0) in p_av_<item>_khososiat stay; closing clears only the
+    ' council's own.
+    Private Shared Sub ClosingKeepsAnotherCouncilsUnfinished(Of T As Form)(ByVal item As String, ByVal prefix As String, ByVal other As String, ByVal menu As String)
+        Session()
+        Dim name As String = prefix & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Query("insert into p_av_" & item & "_khososiat(name_" & item & ",code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
+        Try
+            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, menu)),
+                    Window(Of T)(Sub(f) f.Close()))
+            Assert.Equal(1, Query("select name_" & item & " from p_av_" & item & "_khososiat where name_" & item & "=@p0 and code_dy=@p1", name, other).Rows.Count)
+        Finally
+            Query("delete from p_av_" & item & "_khososiat where code_dy=@p0", other)
+        End Try
+    End Sub
+
+    ' "معرفی کارکرد", opened and closed.
     <Fact>
     Public Sub ClosingTheWorkItemsKeepsAnotherCouncilsUnfinishedProperties()
-        Session()
-        Dim name As String = "کارکرد " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9902"
-        Query("insert into p_av_karkard_khososiat(name_karkard,code_makhfi,code_estekhdam,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
-        Try
-            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکارکردToolStripMenuItem")),
-                    Window(Of D_Frm_Av_Marefi_karkard)(Sub(f) f.Close()))
-            Assert.Equal(1, Query("select name_karkard from p_av_karkard_khososiat where name_karkard=@p0 and code_dy=@p1", name, other).Rows.Count)
-        Finally
-            Query("delete from p_av_karkard_khososiat where code_dy=@p0", other)
-        End Try
+        ClosingKeepsAnotherCouncilsUnfinished(Of D_Frm_Av_Marefi_karkard)("karkard", "کارکرد ", "9902", "معرفیکارکردToolStripMenuItem")
     End Sub
 
-    ' "معرفی مزایا", opened and closed: the properties another council left unfinished (issue
-    ' year 0) stay; closing clears only the council's own.
+    ' "معرفی مزایا", opened and closed.
     <Fact>
     Public Sub ClosingTheEarningsKeepsAnotherCouncilsUnfinishedProperties()
-        Session()
-        Dim name As String = "مزایای " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9902"
-        Query("insert into p_av_mazaya_khososiat(name_mazaya,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
-        Try
-            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیمزایاوکسواتToolStripMenuItem1")),
-                    Window(Of D_Frm_Av_Marefi_Mazaya1)(Sub(f) f.Close()))
-            Assert.Equal(1, Query("select name_mazaya from p_av_mazaya_khososiat where name_mazaya=@p0 and code_dy=@p1", name, other).Rows.Count)
-        Finally
-            Query("delete from p_av_mazaya_khososiat where code_dy=@p0", other)
-        End Try
+        ClosingKeepsAnotherCouncilsUnfinished(Of D_Frm_Av_Marefi_Mazaya1)("mazaya", "مزایای ", "9902", "معرفیمزایاوکسواتToolStripMenuItem1")
     End Sub
 
-    ' "معرفی کسورات", opened and closed: the properties another council left unfinished (issue
-    ' year 0) stay; closing clears only the council's own.
+    ' "معرفی کسورات", opened and closed.
     <Fact>
     Public Sub ClosingTheDeductionsKeepsAnotherCouncilsUnfinishedProperties()
-        Session()
-        Dim name As String = "کسر " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9906"
-        Query("insert into p_av_kosorat_khososiat(name_kosorat,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
-        Try
-            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیکسوراتToolStripMenuItem1")),
-                    Window(Of D_Frm_Av_marefi_Kosorat1)(Sub(f) f.Close()))
-            Assert.Equal(1, Query("select name_kosorat from p_av_kosorat_khososiat where name_kosorat=@p0 and code_dy=@p1", name, other).Rows.Count)
-        Finally
-            Query("delete from p_av_kosorat_khososiat where code_dy=@p0", other)
-        End Try
+        ClosingKeepsAnotherCouncilsUnfinished(Of D_Frm_Av_marefi_Kosorat1)("kosorat", "کسر ", "9906", "معرفیکسوراتToolStripMenuItem1")
     End Sub
 
-    ' "معرفی تعهدات کارفرما", opened and closed: the properties another council left unfinished
-    ' (issue year 0) stay; closing clears only the council's own.
+    ' "معرفی تعهدات کارفرما", opened and closed.
     <Fact>
     Public Sub ClosingTheEmployerCommitmentsKeepsAnotherCouncilsUnfinishedProperties()
-        Session()
-        Dim name As String = "تعهد " & Guid.NewGuid().ToString("N").Substring(0, 6), other As String = "9907"
-        Query("insert into p_av_taahodat_khososiat(name_taahodat,code_estekhdam,code_makhfi,sale_sodor,mahe_sodor,sale_ejra,mahe_ejra,sabt,geyre_faal,code_a,code_sh,code_b,code_da,code_dy) values(@p0,1,1,0,0,0,0,0,0,'0','0','0','0',@p1)", name, other)
-        Try
-            Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "معرفیتعهداتکارفرماToolStripMenuItem")),
-                    Window(Of D_Frm_Av_marefi_Taahodat_karfarma11)(Sub(f) f.Close()))
-            Assert.Equal(1, Query("select name_taahodat from p_av_taahodat_khososiat where name_taahodat=@p0 and code_dy=@p1", name, other).Rows.Count)
-        Finally
-            Query("delete from p_av_taahodat_khososiat where code_dy=@p0", other)
-        End Try
+        ClosingKeepsAnotherCouncilsUnfinished(Of D_Frm_Av_marefi_Taahodat_karfarma11)("taahodat", "تعهد ", "9907", "معرفیتعهداتکارفرماToolStripMenuItem")
     End Sub
 
-    ' "تاریخ مبنای محاسبه" (ذخیره سنوات): a search of the staff by a code or a name typed
-    ' with an apostrophe lists none, and the window goes on.
+    ' A severance window (ذخیره سنوات) opened from its menu item: a search of the staff by a code or
+    ' a name typed with an apostrophe lists none, and the window goes on.
+    Private Shared Sub SearchTakesAnApostrophe(Of T As Form)(ByVal menu As String)
+        Session()
+        Dim listed As New List(Of Integer)
+        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, menu)),
+                Window(Of T)(Sub(f)
+                                 For Each pair In {({"TextBox1", "1'"}), ({"TextBox2", "علی'"})}
+                                     Field(Of Control)(f, pair(0)).Text = pair(1)
+                                     listed.Add(Field(Of DataGridView)(f, "DataGridView1").Rows.Count)
+                                 Next
+                                 f.Close()
+                             End Sub))
+        Assert.Equal({0, 0}, listed.ToArray())
+    End Sub
+
+    ' "تاریخ مبنای محاسبه".
     <Fact>
     Public Sub SeveranceDateSearchTakesAnApostrophe()
-        Session()
-        Dim listed As New List(Of Integer)
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "تاریخمبنایمحاسبهToolStripMenuItem")),
-                Window(Of D_Frm_Av_Sanavat_Tarikh)(Sub(f)
-                                                       For Each pair In {({"TextBox1", "1'"}), ({"TextBox2", "علی'"})}
-                                                           Field(Of Control)(f, pair(0)).Text = pair(1)
-                                                           listed.Add(Field(Of DataGridView)(f, "DataGridView1").Rows.Count)
-                                                       Next
-                                                       f.Close()
-                                                   End Sub))
-        Assert.Equal({0, 0}, listed.ToArray())
+        SearchTakesAnApostrophe(Of D_Frm_Av_Sanavat_Tarikh)("تاریخمبنایمحاسبهToolStripMenuItem")
     End Sub
 
-    ' "اول دوره ذخیره سنوات" (ذخیره سنوات): a search of the staff by a code or a name typed
-    ' with an apostrophe lists none, and the window goes on.
+    ' "اول دوره ذخیره سنوات".
     <Fact>
     Public Sub SeveranceOpeningSearchTakesAnApostrophe()
-        Session()
-        Dim listed As New List(Of Integer)
-        Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "اولدورهذخیرهسنواتToolStripMenuItem")),
-                Window(Of D_Frm_Av_Sanavat_Avalye)(Sub(f)
-                                                       For Each pair In {({"TextBox1", "1'"}), ({"TextBox2", "علی'"})}
-                                                           Field(Of Control)(f, pair(0)).Text = pair(1)
-                                                           listed.Add(Field(Of DataGridView)(f, "DataGridView1").Rows.Count)
-                                                       Next
-                                                       f.Close()
-                                                   End Sub))
-        Assert.Equal({0, 0}, listed.ToArray())
+        SearchTakesAnApostrophe(Of D_Frm_Av_Sanavat_Avalye)("اولدورهذخیرهسنواتToolStripMenuItem")
     End Sub
 
     ' "معرفی کارکرد": the properties of a work-time item, copied (کپی خصوصیات) and pasted
