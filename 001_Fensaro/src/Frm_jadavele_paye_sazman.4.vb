@@ -323,17 +323,17 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' The fragment is kept in s_fd, and dg_show1 then refreshes the grid.
     ''' </summary>
     Private Sub ComboBox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim sss As String
-        sss = Trim(ComboBox3.Text)
-        If sss = Trim(ComboBox3.Items(0)) Then
+        Dim vaziat As String
+        vaziat = Trim(ComboBox3.Text)
+        If vaziat = Trim(ComboBox3.Items(0)) Then
             s_fd = " g_fal=0 "
 
 
-        ElseIf sss = Trim(ComboBox3.Items(1)) Then
+        ElseIf vaziat = Trim(ComboBox3.Items(1)) Then
             s_fd = " g_fal=1 "
 
 
-        ElseIf sss = Trim(ComboBox3.Items(2)) Then
+        ElseIf vaziat = Trim(ComboBox3.Items(2)) Then
             s_fd = " (g_fal=0 or  g_fal=1) "
         Else
             s_fd = " (g_fal=0 or  g_fal=1) "
@@ -348,17 +348,17 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' Same mapping as ComboBox3, stored in s_fb for dg_show2.
     ''' </summary>
     Private Sub ComboBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ce2.SelectedIndexChanged
-        Dim sss As String
-        sss = Trim(ce2.Text)
+        Dim vaziat As String
+        vaziat = Trim(ce2.Text)
 
 
-        If sss = Trim(ce2.Items(0)) Then
+        If vaziat = Trim(ce2.Items(0)) Then
             s_fb = " g_fal=0 "
-        ElseIf sss = Trim(ce2.Items(1)) Then
+        ElseIf vaziat = Trim(ce2.Items(1)) Then
             s_fb = " g_fal=1 "
 
 
-        ElseIf sss = Trim(ce2.Items(2)) Then
+        ElseIf vaziat = Trim(ce2.Items(2)) Then
 
             s_fb = " (g_fal=0 or  g_fal=1) "
 
