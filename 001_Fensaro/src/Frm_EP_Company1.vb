@@ -175,9 +175,9 @@ Partial Public Class Frm_EP_Company1
             Catch ex As Exception
 
             End Try
-            Dim ddd As Byte() = ms.GetBuffer()
+            Dim arm As Byte() = ms.GetBuffer()
             ms.Close()
-            sabt_listbox.Parameters.AddWithValue("@arm", ddd)
+            sabt_listbox.Parameters.AddWithValue("@arm", arm)
             sabt_listbox.Parameters.AddWithValue("@flag", 0)
             sabt_listbox.Parameters.AddWithValue("@sabt", 1)
             If CheckBox1.Checked Then
@@ -254,7 +254,7 @@ Partial Public Class Frm_EP_Company1
                 sabt_listbox_asam.CommandText = " update dehyari set arm=@arm,ShowArm='" & arm_show & "' where code_a='0' and code_sh='0' and code_da='0' and code_b='0' and code_dy='0'   "
             End If
             ' This is the same logo bytes as were stored in shercat.
-            sabt_listbox_asam.Parameters.AddWithValue("@arm", ddd)
+            sabt_listbox_asam.Parameters.AddWithValue("@arm", arm)
 
             Try
                 sabt_listbox_asam.ExecuteNonQuery()
