@@ -179,16 +179,16 @@ Public Class Frm_Emza
         handler.FilePath = AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "a.jpg"
         handler.Refresh()
         handler.ShowIcon = True
-        Dim tt As Integer = 0
+        Dim tedad_scan As Integer = 0
         Try
-            ' tt stays 0 if scanning throws, so a failed scan shows the error message. Only a0.jpg
+            ' tedad_scan stays 0 if scanning throws, so a failed scan shows the error message. Only a0.jpg
             ' is loaded, whatever the count.
-            tt = handler.ScanImages(AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "a", "jpg").Count
+            tedad_scan = handler.ScanImages(AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "a", "jpg").Count
         Catch ex As Exception
 
         End Try
 
-        If tt < 1 Then
+        If tedad_scan < 1 Then
             ShowMessage(1, "اسکنر دچار مشکل می باشد لطفا سیستم را ریست نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading, MsgBoxStyle.OkOnly)
         Else
             crobPictureBox.Load(AppDomain.CurrentDomain.BaseDirectory & "Scan\" & "a0.jpg")
