@@ -372,11 +372,11 @@ Public Class Frm_Emza
             Dim rz As Date = CDate(shamsi_to_miliadi.tabdil(t5.Text)).AddDays(-1)
 
 
-            Dim ss As String = MiladiToShamsi.tabdil(Year, Month, rz.Day)
+            Dim tarikh_payan As String = MiladiToShamsi.tabdil(Year, Month, rz.Day)
 
             ' Closes every open period of this user before the insert runs, in the same
             ' transaction, so a failed insert leaves the period open.
-            closeCmd = New SqlCommand("update amza_karbar_dabirkhane set date_payan='" & ss & "' " & _
+            closeCmd = New SqlCommand("update amza_karbar_dabirkhane set date_payan='" & tarikh_payan & "' " & _
                 "where code_karbar='" & Val(t1.Text) & "' and  (date_payan='' or date_payan is null) ", con_Sys)
             cmd.CommandText = "insert into amza_karbar_dabirkhane (code_karbar, id, sharh, date_shore, date_payan, g_faal, amza)" & _
                 "values(@code_karbar, @id, @sharh, @date_shore, @date_payan, @g_faal, @amza)"
