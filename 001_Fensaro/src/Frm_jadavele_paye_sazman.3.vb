@@ -275,16 +275,16 @@ Partial Public Class Frm_jadavele_paye_sazman
 
             Exit Function
         End If
-        Dim c = ""
+        Dim sefrha = ""
         ' Pads the code with leading zeros to 10 characters. The loop runs 10 - length times, so
         ' "123" gets 7 zeros and becomes "0000000123". A code of 10 or more characters is kept as
         ' typed.
         If Len(Trim(TextBoxX15.Text)) < 10 Then
             For i As Integer = 0 To 9 - Len(Trim(TextBoxX15.Text))
-                c = Trim(c + "0")
+                sefrha = Trim(sefrha + "0")
             Next
         End If
-        code_p = Trim(c + Trim(TextBoxX15.Text))
+        code_p = Trim(sefrha + Trim(TextBoxX15.Text))
 
         If Trim(TextBoxX14.Text) = "" Then
             Pmsgbox.ShowMessage(1, "لطفا نام را وارد نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
