@@ -262,7 +262,6 @@ Partial Public Class Frm_jadavele_paye_sazman
         TreeView2.Enabled = True
     End Sub
     Private Function sabt2_eror() As Boolean
-        Dim b As Boolean = False
         ' Cleared first so that a missing code leaves code_p empty. A failure in a later check
         ' leaves the padded code in place.
         code_p = ""
@@ -314,8 +313,7 @@ Partial Public Class Frm_jadavele_paye_sazman
             TextBoxX14.Focus()
             Exit Function
         End If
-        b = True
-        Return b
+        Return True
     End Function
 
 End Class
