@@ -57,7 +57,6 @@ Partial Public Class Frm_jadavele_paye_sazman
     ''' numbers must be unique only among siblings, while names must be unique in the whole table.
     ''' </summary>
     Private Function test_sabt() As Boolean
-        Dim b As Boolean = False
         If Trim(t1.Text) <> "" Then
 
             Dim dt As DataTable = New DataTable
