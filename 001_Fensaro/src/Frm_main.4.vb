@@ -111,16 +111,16 @@ Partial Public Class Frm_main
                 ' so a failed backup leaves it at '0'.
                 objDbfunctions.FunQry_Sys(" update    shercat  set Bakup='0'  where  id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
 
-                Dim ttt As New DataTable
+                Dim masir_bakup As New DataTable
                 Dim ntoe As New DataTable
 
-                ttt = objDbfunctions.FunQry_Sys("select PatchBakUp from  shercat where id ='" & id_shercat & "'", ClsFunction.DataType.DataTable)
+                masir_bakup = objDbfunctions.FunQry_Sys("select PatchBakUp from  shercat where id ='" & id_shercat & "'", ClsFunction.DataType.DataTable)
 
 
                 ' If no backup folder is set, the settings dialog opens and the method returns
                 ' without closing. Rows(0) throws when no company row exists, which shows the
                 ' error message.
-                If ttt.Rows(0)(0).ToString.Trim = "" Then
+                If masir_bakup.Rows(0)(0).ToString.Trim = "" Then
                     Pmsgbox.ShowMessage(1, "لطفا مسیر تهیه نسخه پشتیبان را انتخاب نمایید", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Call Frm_tanzimat.ShowDialog()
                     Exit Sub
@@ -170,9 +170,9 @@ Partial Public Class Frm_main
                 shercat = objDbfunctions.FunQry_Sys(" select database_name,name,DataKh from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
 
                 ' Backquotes separate hour, m and s because Windows file names cannot contain ':'.
-                Dim PatchBK As String = ttt.Rows(0)(0).ToString.Trim & "\FullBakup_" & Trim(shercat.Rows(0)(0).ToString) & "_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & serversql & ".bak"
+                Dim PatchBK As String = masir_bakup.Rows(0)(0).ToString.Trim & "\FullBakup_" & Trim(shercat.Rows(0)(0).ToString) & "_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & serversql & ".bak"
 
-                Dim PatchBK2 As String = ttt.Rows(0)(0).ToString.Trim & "\FullBakup_mivirel_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & serversql & ".bak"
+                Dim PatchBK2 As String = masir_bakup.Rows(0)(0).ToString.Trim & "\FullBakup_mivirel_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & serversql & ".bak"
 
                 Try
 
@@ -192,7 +192,7 @@ Partial Public Class Frm_main
                     ' m is reassigned here and also read inside its own new value, so after a
                     ' differential run m holds the file path. The differential name has no server
                     ' label.
-                    m = ttt.Rows(0)(0).ToString.Trim & "\DIFFERENTI_" & Trim(shercat.Rows(0)(0).ToString) & "_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
+                    m = masir_bakup.Rows(0)(0).ToString.Trim & "\DIFFERENTI_" & Trim(shercat.Rows(0)(0).ToString) & "_" & Mid(Tar, 1, 4) & "_" & Mid(Tar, 6, 2) & "_" & Mid(Tar, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
 
 
                     cmd = New SqlCommand(" Backup Database " & dbName & " to Disk='" & Replace(m, "'", "''") & "'  WITH  DIFFERENTIAL ", con)
