@@ -47,31 +47,31 @@ Partial Public Class Frm_main
                 .Title = "تهیه نسخه پشتیبان"
             End With
             Dim dateShamsi = MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day)
-            Dim a1 As String = con.ServerVersion
+            Dim versionName As String = con.ServerVersion
             ' ServerVersion is in the form "15.00.2000", so the text before the first dot is the
             ' major version, 15. Integer.Parse throws on a non-numeric part.
-            Dim i2() As String = a1.Split(".")
+            Dim i2() As String = versionName.Split(".")
             Dim ServerVer As Integer = Integer.Parse(i2(0))
             Select Case ServerVer
                 Case 8
-                    a1 = "SQLServer2000"
+                    versionName = "SQLServer2000"
                 Case 9
-                    a1 = "SQLServer2005"
+                    versionName = "SQLServer2005"
                 Case 10
-                    a1 = "SQLServer2008R2"
+                    versionName = "SQLServer2008R2"
                 Case 11
-                    a1 = "SQLServer2012"
+                    versionName = "SQLServer2012"
                 Case 12
-                    a1 = "SQLServer2014"
+                    versionName = "SQLServer2014"
                 Case 13
-                    a1 = "SQLServer2016"
+                    versionName = "SQLServer2016"
                 Case 14
-                    a1 = "SQLServer2017"
+                    versionName = "SQLServer2017"
                 Case 15
-                    a1 = "SQLServer2019"
+                    versionName = "SQLServer2019"
                 Case 16
-                    a1 = "SQLServer2022"
-                ' For an unlisted major version, a1 keeps the full version string, so the name
+                    versionName = "SQLServer2022"
+                ' For an unlisted major version, versionName keeps the full version string, so the name
                 ' ends with, for example, "_17.00.1000".
                 Case Else
                     ServerVer = ServerVer
@@ -79,7 +79,7 @@ Partial Public Class Frm_main
             ' The Mid offsets assume a yyyy?mm?dd date with separators at positions 5 and 8.
             ' Example: "1402/05/03", hour 14, m "30", s "05" and version 15 give
             ' "FullBakup_Acc1_1402_05_03-14`30`05_SQLServer2019". The hour is not zero-padded.
-            Dim f = "FullBakup_" & Trim(d.Rows(0)(0).ToString) & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & "_" & a1
+            Dim f = "FullBakup_" & Trim(d.Rows(0)(0).ToString) & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & "_" & versionName
             Dim a = Frm_vorod.buffer & "\backup_data\Sys\ّFullBakup_" & Frm_vorod.NameFensaroSys & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
             SaveFileDialog1.FileName = f
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
