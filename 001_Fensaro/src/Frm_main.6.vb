@@ -79,9 +79,9 @@ Partial Public Class Frm_main
             ' The Mid offsets assume a yyyy?mm?dd date with separators at positions 5 and 8.
             ' Example: "1402/05/03", hour 14, m "30", s "05" and version 15 give
             ' "FullBakup_Acc1_1402_05_03-14`30`05_SQLServer2019". The hour is not zero-padded.
-            Dim f = "FullBakup_" & Trim(d.Rows(0)(0).ToString) & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & "_" & versionName
+            Dim fileName = "FullBakup_" & Trim(d.Rows(0)(0).ToString) & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & "_" & versionName
             Dim a = Frm_vorod.buffer & "\backup_data\Sys\ّFullBakup_" & Frm_vorod.NameFensaroSys & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
-            SaveFileDialog1.FileName = f
+            SaveFileDialog1.FileName = fileName
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 Dim a2 = SaveFileDialog1.FileName
                 Try
