@@ -80,7 +80,7 @@ Partial Public Class Frm_main
             ' Example: "1402/05/03", hour 14, m "30", s "05" and version 15 give
             ' "FullBakup_Acc1_1402_05_03-14`30`05_SQLServer2019". The hour is not zero-padded.
             Dim fileName = "FullBakup_" & Trim(d.Rows(0)(0).ToString) & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & "_" & versionName
-            Dim a = Frm_vorod.buffer & "\backup_data\Sys\ّFullBakup_" & Frm_vorod.NameFensaroSys & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
+            Dim sysBackupPath = Frm_vorod.buffer & "\backup_data\Sys\ّFullBakup_" & Frm_vorod.NameFensaroSys & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
             SaveFileDialog1.FileName = fileName
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 Dim a2 = SaveFileDialog1.FileName
@@ -96,9 +96,9 @@ Partial Public Class Frm_main
                 ' ShowDialog blocks until the splash closes, so the backups start only after that.
                 SplashScreen11.ShowDialog()
                 ' The splash (Bakup) has written the company database to the chosen file; the
-                ' Fensaro_Sys backup goes to the prepared path a. The company database name in the
+                ' Fensaro_Sys backup goes to the prepared path sysBackupPath. The company database name in the
                 ' chosen file name only serves as the marker replaced for the other backups.
-                objDbfunctions.FunQry_Sys("Backup Database Fensaro_Sys to Disk='" & a.Replace("'", "''") & "'", ClsFunction.DataType.DataTable)
+                objDbfunctions.FunQry_Sys("Backup Database Fensaro_Sys to Disk='" & sysBackupPath.Replace("'", "''") & "'", ClsFunction.DataType.DataTable)
                 ' The warehouse database is backed up only when SystemAV is set.
                 If SystemAV = True Then
                     Dim cmd As New SqlCommand
