@@ -83,7 +83,6 @@ Partial Public Class Frm_main
             Dim sysBackupPath = Frm_vorod.buffer & "\backup_data\Sys\ّFullBakup_" & Frm_vorod.NameFensaroSys & "_" & Mid(dateShamsi, 1, 4) & "_" & Mid(dateShamsi, 6, 2) & "_" & Mid(dateShamsi, 9, 2) & "-" & info.Hour & "`" & m & "`" & s & ".bak"
             SaveFileDialog1.FileName = fileName
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-                Dim a2 = SaveFileDialog1.FileName
                 Try
                     ' BACKUP without INIT appends to an existing file, so the old file is deleted
                     ' first to leave only this backup in it. Errors are ignored, for example when
