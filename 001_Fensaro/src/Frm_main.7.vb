@@ -196,11 +196,11 @@ Partial Public Class Frm_main
 
                 ' Takes the first four characters of the Shamsi date as the year. For example,
                 ' "1402/05/17" gives "1402".
-                Dim s As String = Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 1, 4)
+                Dim sal_jari As String = Mid(MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day), 1, 4)
                 Dim dtsalmali As New DataTable
                 ' Selects the highest sal_mali code whose start date (shoro) begins with the
                 ' current Shamsi year, limited to this municipality's five codes.
-                dtsalmali = objDbfunctions.FunQry(" SELECT code,name  FROM sal_mali   where code_a='" & calriro.set_data.code_a & "'  and code_sh='" & calriro.set_data.code_sh & "' and code_b='" & calriro.set_data.code_b & "' and code_da='" & calriro.set_data.code_da & "' and code_dy='" & calriro.set_data.code_dy & "' and code in (SELECT max(code)  FROM sal_mali   where substring(shoro,1,4)='" & s & "' and   code_a='" & calriro.set_data.code_a & "'  and code_sh='" & calriro.set_data.code_sh & "' and code_b='" & calriro.set_data.code_b & "' and code_da='" & calriro.set_data.code_da & "' and code_dy='" & calriro.set_data.code_dy & "')", ClsFunction.DataType.DataTable)
+                dtsalmali = objDbfunctions.FunQry(" SELECT code,name  FROM sal_mali   where code_a='" & calriro.set_data.code_a & "'  and code_sh='" & calriro.set_data.code_sh & "' and code_b='" & calriro.set_data.code_b & "' and code_da='" & calriro.set_data.code_da & "' and code_dy='" & calriro.set_data.code_dy & "' and code in (SELECT max(code)  FROM sal_mali   where substring(shoro,1,4)='" & sal_jari & "' and   code_a='" & calriro.set_data.code_a & "'  and code_sh='" & calriro.set_data.code_sh & "' and code_b='" & calriro.set_data.code_b & "' and code_da='" & calriro.set_data.code_da & "' and code_dy='" & calriro.set_data.code_dy & "')", ClsFunction.DataType.DataTable)
                 If dtsalmali.Rows.Count > 0 Then
                     ' A code of zero or text that is not numeric counts as no fiscal year, which
                     ' leads to LodeSalmali instead of opening the module.
