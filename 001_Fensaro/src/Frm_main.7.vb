@@ -258,36 +258,36 @@ Partial Public Class Frm_main
         Dim dt_sh As New DataTable
         dt_sh = objDbfunctions.FunQry_Sys(" select database_name from shercat where id ='" & id_shercat & "' ", ClsFunction.DataType.DataTable)
 
-        Dim s As String = set_data.con.ServerVersion
+        Dim versionName As String = set_data.con.ServerVersion
 
         ' Maps the major part of ServerVersion to a label, for example "15.00.2000" gives 15,
         ' which maps to "SQLServer2019". Any other major number leaves the raw version string in
         ' place. Integer.Parse throws if the major part is not numeric.
-        Select Case Integer.Parse(s.Split(New String() {"."}, StringSplitOptions.None)(0))
+        Select Case Integer.Parse(versionName.Split(New String() {"."}, StringSplitOptions.None)(0))
             Case 8
-                s = "SQLServer2000"
+                versionName = "SQLServer2000"
             Case 9
-                s = "SQLServer2005"
+                versionName = "SQLServer2005"
             Case 10
-                s = "SQLServer2008R2"
+                versionName = "SQLServer2008R2"
             Case 11
-                s = "SQLServer2012"
+                versionName = "SQLServer2012"
             Case 12
-                s = "SQLServer2014"
+                versionName = "SQLServer2014"
             Case 13
-                s = "SQLServer2016"
+                versionName = "SQLServer2016"
             Case 14
-                s = "SQLServer2017"
+                versionName = "SQLServer2017"
             Case 15
-                s = "SQLServer2019"
+                versionName = "SQLServer2019"
             Case 16
-                s = "SQLServer2022"
+                versionName = "SQLServer2022"
             Case Else
         End Select
 
         ' Single quotes in the chosen path are doubled so the path stays inside the T-SQL string
         ' literal. SQL Server accepts WITH DIFFERENTIAL only after a full backup of the same
-        ' database exists. The server label s belongs in the file name BakD proposes, not in the
+        ' database exists. The server label versionName belongs in the file name BakD proposes, not in the
         ' database name.
         objDbfunctions.FunQry(" Backup Database " & Trim(dt_sh.Rows(0)(0).ToString) & " to Disk='" & Replace(SaveFileDialog1.FileName, "'", "''") & "'  WITH  DIFFERENTIAL ", ClsFunction.DataType.DataTable)
 
