@@ -364,9 +364,9 @@ Partial Public Class Frm_main
 
                 End Try
 
-                Dim x As New SplashScreen111
-                x.noe = 2
-                x.ShowDialog()
+                Dim splash As New SplashScreen111
+                splash.noe = 2
+                splash.ShowDialog()
                 ShowMessage(1, "تهیه نسخه  پشتیبان انجام شد", "پیغام ", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 ' The company is flagged as backed up only after the splash dialog returns and the
                 ' success message has been shown.
