@@ -63,8 +63,8 @@ Partial Public Class Frm_vorod
             ShabakeA()
         End If
         Frm_tanzimatFensaro1.dt_show()
-        Dim a As New System.Threading.Thread(AddressOf TestUpdate)
-        a.Start()
+        Dim updateThread As New System.Threading.Thread(AddressOf TestUpdate)
+        updateThread.Start()
 
         set_data.demo = False
         If set_data.demo = True Then
