@@ -26,7 +26,7 @@ Partial Public Class Frm_vorod
             ' Ten characters, a zero and nine spaces, written as code_b and code_da on every row
             ' sent.
             Dim code_b As String = "0         "
-            Dim da As String = "0         "
+            Dim code_da As String = "0         "
 
             ' Only the first row by id that has all three codes non-empty is used. If there is
             ' none, nothing is deleted or sent.
@@ -100,7 +100,7 @@ Partial Public Class Frm_vorod
             ' of this select must match the remote table exactly. Local rows are picked by
             ' code_a='0' and sent with the company codes as constant columns instead. The where
             ' string is empty, so no other filter applies.
-            dt = objDbfunctions.FunQryErsal(" select code_p, code_tahsil, code_madrak, balatarin, code_reshte, tarikh_akhz, code_keshvar, code_ostan, code_shahr, name_mahale_tahsil, tozihat, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from p_ep_tahsilat   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_p, code_tahsil, code_madrak, balatarin, code_reshte, tarikh_akhz, code_keshvar, code_ostan, code_shahr, name_mahale_tahsil, tozihat, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy   from p_ep_tahsilat   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     ' BulkCopyTimeout is in seconds: 1,000,000 s is about 11.6 days per table.
@@ -125,7 +125,7 @@ Partial Public Class Frm_vorod
             End If
 
 
-            dt = objDbfunctions.FunQryErsal(" select code_p, vazhiet_nazam, date_az, date_kh, alate_moafiat, din, mazhab, meliat, code_keshvar, sh_govahiname, sh_pasport, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from p_Ep_sayer   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_p, vazhiet_nazam, date_az, date_kh, alate_moafiat, din, mazhab, meliat, code_keshvar, sh_govahiname, sh_pasport, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy   from p_Ep_sayer   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -147,7 +147,7 @@ Partial Public Class Frm_vorod
 
             ' Personnel rows, including the pic, UserName and Pas columns, are copied as they are.
             dt = objDbfunctions.FunQryErsal(" select code_p, name_p, family_p, name_padar, code_keshvar_sodor, code_ostan_sodor, code_shahr_sodor, code_keshvar_tavalod, code_ostan_tavalod, code_shahr_tavalod, jansiat, sh_shanasname, sh_seryal_a, sh_seryal_b, " & _
-         "         code_mali, tarikh_tavalod, tarikh_sodor, pic, bakhsh_sodor, tahol, g_fal, sabt, flag, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , DateG_fal, UserName, Pas  from p_etlate_persnel   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+         "         code_mali, tarikh_tavalod, tarikh_sodor, pic, bakhsh_sodor, tahol, g_fal, sabt, flag, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , DateG_fal, UserName, Pas  from p_etlate_persnel   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -167,7 +167,7 @@ Partial Public Class Frm_vorod
             End If
 
             ' Id is taken from the local row and sent in the position the remote table expects.
-            dt = objDbfunctions.FunQryErsal(" select code_p, noe_bime, name_bime, tarikh_bime_shode, shomare_daftarche, sabt, mafiat_takmili, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , Id  from p_ep_bime_sarbarg   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_p, noe_bime, name_bime, tarikh_bime_shode, shomare_daftarche, sabt, mafiat_takmili, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , Id  from p_ep_bime_sarbarg   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -185,7 +185,7 @@ Partial Public Class Frm_vorod
                     End Try
                 End Using
             End If
-            dt = objDbfunctions.FunQryErsal(" select  code_p, tarikh_ejra, sahme_karfarma, sahme_bikari, sahme_bime_shode, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , Cosahme_karfarma, Cosahme_bikari, Cosahme_bime_shode, TedadFarzand  from p_ep_bime_Ejtemai   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select  code_p, tarikh_ejra, sahme_karfarma, sahme_bikari, sahme_bime_shode, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , Cosahme_karfarma, Cosahme_bikari, Cosahme_bime_shode, TedadFarzand  from p_ep_bime_Ejtemai   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -204,7 +204,7 @@ Partial Public Class Frm_vorod
                 End Using
             End If
 
-            dt = objDbfunctions.FunQryErsal(" select  code_p, tarikh_ejra, tabai1, tabai2, tabai3, moafiat_janbazi, vaziat_bime_shode, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , NoeMafiyatKarfarma, NoeMafiyatKarmand  from p_ep_bime_darmani   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select  code_p, tarikh_ejra, tabai1, tabai2, tabai3, moafiat_janbazi, vaziat_bime_shode, sabt, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , NoeMafiyatKarfarma, NoeMafiyatKarmand  from p_ep_bime_darmani   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -222,7 +222,7 @@ Partial Public Class Frm_vorod
                     End Try
                 End Using
             End If
-            dt = objDbfunctions.FunQryErsal(" select code_p, sh_hokm, name_mazaya, mablag, date_ejra, olaviat, sabt, flag, code_estekhdam, code_makhfi, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from p_Ev_Ahkam_Hogog   where  code_a='0'     " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_p, sh_hokm, name_mazaya, mablag, date_ejra, olaviat, sabt, flag, code_estekhdam, code_makhfi, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy   from p_Ev_Ahkam_Hogog   where  code_a='0'     " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -241,7 +241,7 @@ Partial Public Class Frm_vorod
                 End Using
             End If
 
-            dt = objDbfunctions.FunQryErsal(" select  code_p, sh_hokm, code_shogle, date_sodor, name_hokm, code_estakhdam, code_post, code_mahal_khadmat, code_markaz_hazine, date_estakhdam, noe_khadmat, date_ejra, date_atabar, sharh, flag, sabt, olaviat,    estekhdame_jadid, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , NoeKar, Sabege, Shagel, SabegeDehtar, TedadDeh  from p_Ev_Ahkam_Moshakhasat   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select  code_p, sh_hokm, code_shogle, date_sodor, name_hokm, code_estakhdam, code_post, code_mahal_khadmat, code_markaz_hazine, date_estakhdam, noe_khadmat, date_ejra, date_atabar, sharh, flag, sabt, olaviat,    estekhdame_jadid, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , NoeKar, Sabege, Shagel, SabegeDehtar, TedadDeh  from p_Ev_Ahkam_Moshakhasat   where  code_a='0'      " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -262,7 +262,7 @@ Partial Public Class Frm_vorod
 
             dt = objDbfunctions.FunQryErsal(" select   code_p, sh_hokm, shomare_parvande, code_gorohe_maliati, code_taminejtemai, shomare_bimetaminejtemai, code_bimedarmani, shomare_bimedarmani, code_bimebazneshastagi, shomare_bimebazneshastagi, " & _
       "      code_bimedana, shomare_bimedana, code_bimealborz, shomare_bimealborz, sabt, flag, chek_taminejtemai, chek_bimedarmani, chek_bimebazneshastagi, chek_darayi, chek_takmili, mafiattakmili, chek_omr, mafiatomr, " & _
-      "       '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy , Pasandaz  from p_Ev_Ahkam_Sayer  where  code_a='0'    " & where & "", ClsFunction.DataType.DataTable)
+      "       '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy , Pasandaz  from p_Ev_Ahkam_Sayer  where  code_a='0'    " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -285,7 +285,7 @@ Partial Public Class Frm_vorod
             ' Unlike the other tables, there is no code_a filter here, so every local salary row
             ' with sal_jari after 1397 is sent. If the remote id is an identity column,
             ' SqlBulkCopy without KeepIdentity gives the rows new values.
-            dt = objDbfunctions.FunQryErsal(" select  code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Hogog  where  sal_jari>1397    " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select  code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Hogog  where  sal_jari>1397    " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
@@ -305,7 +305,7 @@ Partial Public Class Frm_vorod
             End If
             ' Back-pay rows are selected by sal_moaser, not sal_jari, matching the column used in
             ' the remote delete.
-            dt = objDbfunctions.FunQryErsal(" select code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, sal_moaser, mah_moaser, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Moavage  where  sal_moaser>1397    " & where & "", ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQryErsal(" select code_estakhdam, sal_jari, mah_jari, code_p, olaviat, noe_amalkar, name_amalkar, magdar, noe, sal_moaser, mah_moaser, id, '" & code_a & "' as  code_a, '" & code_sh & "' as code_sh,'" & code_b & "' as code_b, '" & code_da & "' as code_da,'" & code_dy & "' as code_dy   from  p_M_Mohasebe_Moavage  where  sal_moaser>1397    " & where & "", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Using bulkCopy As New SqlBulkCopy(c_Secretariat)
                     bulkCopy.BulkCopyTimeout = 1000000
