@@ -508,8 +508,8 @@ Partial Public Class Frm_vorod
         Try
             ' AddFontResource makes the font usable for this session without installing it. A
             ' failure leaves the default font in use.
-            Dim fff As String = Me.buffer & ("\font\Nazanin.ttf")
-            AddFontResource(fff)
+            Dim fontPath As String = Me.buffer & ("\font\Nazanin.ttf")
+            AddFontResource(fontPath)
         Catch ex As Exception
         End Try
         ' t1 is enabled only once the form is shown, which pairs with the disable in Load.
