@@ -15,28 +15,28 @@ Partial Public Class Frm_tarif_karbarDehyari1
     ''' </summary>
     Private Sub CheckBox2_ClickA()
         Dim j As Integer
-        ' b counts how many items have been removed so far. Each removal shifts the later items
-        ' down by one, so b is the offset between the loop counter and the real index.
-        Dim b As Integer = 0
+        ' tedad_hazf counts how many items have been removed so far. Each removal shifts the later items
+        ' down by one, so tedad_hazf is the offset between the loop counter and the real index.
+        Dim tedad_hazf As Integer = 0
         j = 0
         ' With an empty list the loop is skipped, and a check only adds entries.
         If list.Count > 0 Then
             ' A For loop evaluates list.Count - 1 once, before the first pass, so the bound does
-            ' not shrink as items are removed. Subtracting b keeps each index in range. For
-            ' example, with 5 items where indexes 1 and 2 match: j=1 removes index 1 (b=1), j=2
-            ' reads index 1 (the old item 2) and removes it (b=2), and j=3 and j=4 read indexes 1
+            ' not shrink as items are removed. Subtracting tedad_hazf keeps each index in range. For
+            ' example, with 5 items where indexes 1 and 2 match: j=1 removes index 1 (tedad_hazf=1), j=2
+            ' reads index 1 (the old item 2) and removes it (tedad_hazf=2), and j=3 and j=4 read indexes 1
             ' and 2, the old items 3 and 4.
             For j = 0 To list.Count - 1
                 ' Only Sys and Menu are compared, not IdKarbar, so every accounting entry for this
                 ' group is removed whichever user it carries. Under Option Compare Text this "="
                 ' is a text comparison. And is not short-circuiting in VB, so both sides are
                 ' evaluated every pass.
-                If (list(j - b).Sys = "حسابداری" And list(j - b).Menu = DataGridView1.CurrentRow.Cells(0).Value.ToString().Trim) Then
+                If (list(j - tedad_hazf).Sys = "حسابداری" And list(j - tedad_hazf).Menu = DataGridView1.CurrentRow.Cells(0).Value.ToString().Trim) Then
                     ' Removing first and adding afterwards means a second click on the same group
                     ' does not duplicate entries. Unchecking leaves the group with no entries at
                     ' all.
-                    list.RemoveAt((j - b))
-                    b += 1
+                    list.RemoveAt((j - tedad_hazf))
+                    tedad_hazf += 1
                 End If
             Next
         End If
