@@ -27,7 +27,6 @@ Public Class Form_entakhab_hasab1
         Close()
     End Sub
     Private Sub db_goroh_show()
-        Dim s As String = ""
         Dim dt As New DataTable
         dt = objDbfunctions.FunQry_Sys("select code_a, code_sh, code_b, code_da, code_dy from dehyarientekabMaxSath where  code_dy<>'' and code_dy is not null and  Id='" & IdDeh & "' and code_dy<>'0' ", DataType.DataTable)
 
