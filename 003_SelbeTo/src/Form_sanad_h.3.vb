@@ -61,9 +61,9 @@ Partial Public Class Form_sanad_h
 
         End Try
 
-        Dim s As New DataGridViewCellStyle
-        s.BackColor = Color.WhiteSmoke  'خاکستری
-        DataGridView1.AlternatingRowsDefaultCellStyle = s
+        Dim alternateRows As New DataGridViewCellStyle
+        alternateRows.BackColor = Color.WhiteSmoke  'خاکستری
+        DataGridView1.AlternatingRowsDefaultCellStyle = alternateRows
 
     End Sub
     Sub db_show_k()
