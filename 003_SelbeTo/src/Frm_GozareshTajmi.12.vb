@@ -316,7 +316,7 @@ Partial Public Class Frm_GozareshTajmi
                 Catch ex As Exception
 
                 End Try
-                Dim s As Integer = 1
+                Dim radif As Integer = 1
                 Dim ast_p As Double = 0
                 Dim ast_j As Double = 0
                 Dim ast_o As Double = 0
@@ -351,30 +351,30 @@ Partial Public Class Frm_GozareshTajmi
                     For h = 0 To dtb.Rows.Count - 1
                         ' The income columns depend on the report type. Indexes 0 and 2 take
                         ' fields 1, 2 and 3, and index 1 takes fields 1, 5 and 6. For any other
-                        ' index no row is added, yet s and sum_ghourat still advance.
+                        ' index no row is added, yet radif and sum_ghourat still advance.
                         If c11.SelectedIndex = 0 Or c11.SelectedIndex = 2 Then
-                            amar_g.Tables("tafrig").Rows.Add(Trim(dtb.Rows(h)(0).ToString), Val(dtb.Rows(h)(1).ToString), Val(dtb.Rows(h)(2).ToString), Val(dtb.Rows(h)(3).ToString), "", 0, 0, 0, s, Trim(dtb.Rows(h)(4).ToString), "")
+                            amar_g.Tables("tafrig").Rows.Add(Trim(dtb.Rows(h)(0).ToString), Val(dtb.Rows(h)(1).ToString), Val(dtb.Rows(h)(2).ToString), Val(dtb.Rows(h)(3).ToString), "", 0, 0, 0, radif, Trim(dtb.Rows(h)(4).ToString), "")
                             ast_p += Val(dtb.Rows(h)(1).ToString)
                             ast_j += Val(dtb.Rows(h)(2).ToString)
                             ast_o += Val(dtb.Rows(h)(3).ToString)
                         End If
                         If c11.SelectedIndex = 1 Then
-                            amar_g.Tables("tafrig").Rows.Add(Trim(dtb.Rows(h)(0).ToString), Val(dtb.Rows(h)(1).ToString), Val(dtb.Rows(h)(5).ToString), Val(dtb.Rows(h)(6).ToString), "", 0, 0, 0, s, Trim(dtb.Rows(h)(4).ToString), "")
+                            amar_g.Tables("tafrig").Rows.Add(Trim(dtb.Rows(h)(0).ToString), Val(dtb.Rows(h)(1).ToString), Val(dtb.Rows(h)(5).ToString), Val(dtb.Rows(h)(6).ToString), "", 0, 0, 0, radif, Trim(dtb.Rows(h)(4).ToString), "")
                             ast_p += Val(dtb.Rows(h)(1).ToString)
                             ast_j += Val(dtb.Rows(h)(5).ToString)
                             ast_o += Val(dtb.Rows(h)(6).ToString)
                         End If
-                        s += 1
+                        radif += 1
                         ' sum_ghourat always adds field 1, whatever the report type, at its
                         ' original scale.
                         sum_ghourat += Val(dtb.Rows(h)(1).ToString)
                     Next
                     ' These are the closing income rows: the total and a zero row for credit from
-                    ' other institutions. Both take the next order numbers from s.
-                    amar_g.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", ast_p, ast_j, ast_o, "", 0, 0, 0, s, "", "")
-                    s += 1
-                    amar_g.Tables("tafrig").Rows.Add("اعتبار دريافتي از ساير موسسات", 0, 0, 0, "", 0, 0, 0, s, "", "")
-                    s += 1
+                    ' other institutions. Both take the next order numbers from radif.
+                    amar_g.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", ast_p, ast_j, ast_o, "", 0, 0, 0, radif, "", "")
+                    radif += 1
+                    amar_g.Tables("tafrig").Rows.Add("اعتبار دريافتي از ساير موسسات", 0, 0, 0, "", 0, 0, 0, radif, "", "")
+                    radif += 1
 
                 End If
                 Dim tadadDe As Double = 0
@@ -403,8 +403,8 @@ Partial Public Class Frm_GozareshTajmi
                     amar_g.Tables("tafrig").Rows(0)(7) = tadadDe
                     amar_g.Tables("tafrig").Rows(0)("code_h_h") = ""
                 Else
-                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات اداري", tadadDe, 0, tadadDe, s, "", "")
-                    s += 1
+                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات اداري", tadadDe, 0, tadadDe, radif, "", "")
+                    radif += 1
                 End If
                 Dim tadadDe1 As Double = 0
                 dtb = objDbfunctions.FunQry("select sum (mab_bad-mab_bas) from sanad2 " _
@@ -421,16 +421,16 @@ Partial Public Class Frm_GozareshTajmi
                     amar_g.Tables("tafrig").Rows(1)(7) = tadadDe1
                     amar_g.Tables("tafrig").Rows(1)("code_h_h") = ""
                 Else
-                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات روستائي", tadadDe1, 0, tadadDe1, s, "", "")
-                    s += 1
+                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات روستائي", tadadDe1, 0, tadadDe1, radif, "", "")
+                    radif += 1
                 End If
                 If amar_g.Tables("tafrig").Rows.Count > 2 Then
                     amar_g.Tables("tafrig").Rows(2)(4) = "وظيفه عمران روستائي"
                     amar_g.Tables("tafrig").Rows(2)(5) = 0
                     amar_g.Tables("tafrig").Rows(2)("code_h_h") = ""
                 Else
-                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه عمران روستائي", 0, 0, 0, s, "", "")
-                    s += 1
+                    amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه عمران روستائي", 0, 0, 0, radif, "", "")
+                    radif += 1
                 End If
                 Dim report As New bodje_p_11
                 chap_samat = True
@@ -472,8 +472,8 @@ Partial Public Class Frm_GozareshTajmi
                                 amar_g.Tables("tafrig").Rows(h + 3)(7) = Math.Round(dtb.Rows(h)(0).ToString / 1000)
                                 amar_g.Tables("tafrig").Rows(h + 3)("code_h_h") = Trim(dtb.Rows(h)(1).ToString)
                             Else
-                                amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, Trim(dtb.Rows(h)(2).ToString), 0, Val(Math.Round(dtb.Rows(h)(0).ToString / 1000)), Val(Math.Round(dtb.Rows(h)(0).ToString / 1000)), s, "", Trim(dtb.Rows(h)(1).ToString))
-                                s += 1
+                                amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, Trim(dtb.Rows(h)(2).ToString), 0, Val(Math.Round(dtb.Rows(h)(0).ToString / 1000)), Val(Math.Round(dtb.Rows(h)(0).ToString / 1000)), radif, "", Trim(dtb.Rows(h)(1).ToString))
+                                radif += 1
                             End If
                             sum_mojodi_aval_tafrig_p += Val(Math.Round(dtb.Rows(h)(0).ToString / 1000))
                         End If
@@ -489,8 +489,8 @@ Partial Public Class Frm_GozareshTajmi
                         amar_g.Tables("tafrig").Rows(h + 1 + 3)(7) = sum_mojodi_aval_tafrig_p
                         amar_g.Tables("tafrig").Rows(h + 1 + 3)("code_h_h") = ""
                     Else
-                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع وظيفه عمراني روستا", 0, sum_mojodi_aval_tafrig_p, sum_mojodi_aval_tafrig_p, s, "", "")
-                        s += 1
+                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع وظيفه عمراني روستا", 0, sum_mojodi_aval_tafrig_p, sum_mojodi_aval_tafrig_p, radif, "", "")
+                        radif += 1
                     End If
                     ' The grand total of expenses is the two fixed lines plus the development sum.
                     If amar_g.Tables("tafrig").Rows.Count > h + 1 + 4 Then
@@ -500,16 +500,16 @@ Partial Public Class Frm_GozareshTajmi
                         amar_g.Tables("tafrig").Rows(h + 1 + 4)(7) = tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p
                         amar_g.Tables("tafrig").Rows(h + 1 + 4)("code_h_h") = ""
                     Else
-                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع کل هزينه هاي دهياري", tadadDe1 + tadadDe, sum_mojodi_aval_tafrig_p, tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p, s, "", "")
-                        s += 1
+                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع کل هزينه هاي دهياري", tadadDe1 + tadadDe, sum_mojodi_aval_tafrig_p, tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p, radif, "", "")
+                        radif += 1
                     End If
                     If amar_g.Tables("tafrig").Rows.Count > h + 1 + 5 Then
                         amar_g.Tables("tafrig").Rows(h + 1 + 5)(4) = "هزينه از محل ساير اعتبارات"
                         amar_g.Tables("tafrig").Rows(h + 1 + 5)(5) = 0
                         amar_g.Tables("tafrig").Rows(h + 1 + 5)(10) = ""
                     Else
-                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "هزينه از محل ساير اعتبارات", 0, 0, 0, s, "", "")
-                        s += 1
+                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "هزينه از محل ساير اعتبارات", 0, 0, 0, radif, "", "")
+                        radif += 1
                     End If
                     If amar_g.Tables("tafrig").Rows.Count > h + 1 + 6 Then
                         amar_g.Tables("tafrig").Rows(h + 1 + 6)(4) = "موجودي آخر دوره"
@@ -520,8 +520,8 @@ Partial Public Class Frm_GozareshTajmi
                         amar_g.Tables("tafrig").Rows(h + 1 + 6)(7) = sum_ghourat - (tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p)
                         amar_g.Tables("tafrig").Rows(h + 1 + 6)("code_h_h") = ""
                     Else
-                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "موجودي آخر دوره", 0, 0, sum_ghourat - (tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p), s, "", "")
-                        s += 1
+                        amar_g.Tables("tafrig").Rows.Add("", 0, 0, 0, "موجودي آخر دوره", 0, 0, sum_ghourat - (tadadDe1 + tadadDe + sum_mojodi_aval_tafrig_p), radif, "", "")
+                        radif += 1
                     End If
                 End If
 
