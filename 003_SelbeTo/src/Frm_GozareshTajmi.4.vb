@@ -15,25 +15,25 @@ Partial Public Class Frm_GozareshTajmi
         dt_ad1 = New DataTable
         dt_ad2 = New DataTable
         dt_ad3 = New DataTable
-        Dim s As String = ""
+        Dim s_where As String = ""
         Dim j As Integer
         ' The flags are checked in the order SabtDy, SabtDa, SabtBa, SabtSh, and the first one set
-        ' wins. If none is set, s stays "".
+        ' wins. If none is set, s_where stays "".
         dtpp = objDbfunctions.FunQry("select top(1) id from dehyariShow where  Id='" & IdDeh & "' and SabtDy='1'  ", ClsFunction.DataType.DataTable)
         If dtpp.Rows.Count > 0 Then
-            s = "  where   Id='" & IdDeh & "' and  SabtDy='1'  "
+            s_where = "  where   Id='" & IdDeh & "' and  SabtDy='1'  "
         Else
             dtpp = objDbfunctions.FunQry("select top(1) id from dehyariShow where  Id='" & IdDeh & "' and SabtDa='1'  ", ClsFunction.DataType.DataTable)
             If dtpp.Rows.Count > 0 Then
-                s = "  where   Id='" & IdDeh & "' and  SabtDa='1'  "
+                s_where = "  where   Id='" & IdDeh & "' and  SabtDa='1'  "
             Else
                 dtpp = objDbfunctions.FunQry("select top(1) id from dehyariShow where  Id='" & IdDeh & "' and SabtBa='1'  ", ClsFunction.DataType.DataTable)
                 If dtpp.Rows.Count > 0 Then
-                    s = "  where   Id='" & IdDeh & "' and  SabtBa='1'   "
+                    s_where = "  where   Id='" & IdDeh & "' and  SabtBa='1'   "
                 Else
                     dtpp = objDbfunctions.FunQry("select top(1) id from dehyariShow where  Id='" & IdDeh & "' and SabtSh='1'  ", ClsFunction.DataType.DataTable)
                     If dtpp.Rows.Count > 0 Then
-                        s = "  where  Id='" & IdDeh & "' and  SabtSh='1'   "
+                        s_where = "  where  Id='" & IdDeh & "' and  SabtSh='1'   "
                     End If
                 End If
             End If
