@@ -18,7 +18,7 @@ Partial Public Class Frm_GozareshTajmi
         dt = objDbfunctions.FunQry("SELECT      name_m , SUM(mab_boje_p) AS jam_d,    SUM(ROUND(mab_boje_p * sahm_jari / 100, 0)) AS sahm_jar, SUM(ROUND(mab_boje_p * (100 - sahm_jari) / 100, 0)) AS sahm_omrani,code_hm" & _
                                    "    FROM  budje_pishnahadi_daramad_show  " & ClsFunction.SetSelectDeh("budje_pishnahadi_daramad_show").Replace("and", " where ") & " GROUP BY name_m, code_g, code_k, code_m,salmali,code_hm  HAVING         salmali=" & Val(set_data.id_salmali) & "  ORDER BY code_g, code_k, code_m", ClsFunction.DataType.DataTable)
         j = 0
-        Dim s As Decimal
+        Dim sum_k_daramad As Decimal
 
         If dt.Rows.Count > 0 Then
 
@@ -31,7 +31,7 @@ Partial Public Class Frm_GozareshTajmi
                 q2 = q2 + Val(dt.Rows(j)(2).ToString)
                 q3 = q3 + Val(dt.Rows(j)(3).ToString)
                 i = i + 1
-                s = s + Val(dt.Rows(j)(1).ToString)
+                sum_k_daramad = sum_k_daramad + Val(dt.Rows(j)(1).ToString)
 
             Next
             CoTafrigRep.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", q1, q2, q3, "", 0, 0, 0, i, "", "")
@@ -176,8 +176,8 @@ Partial Public Class Frm_GozareshTajmi
         Else
             rptDocument_8.SetParameterValue("tatarikh", "")
         End If
-        ' s is summed from the same column as q1.
-        rptDocument_8.SetParameterValue("sum_k_daramad", s)
+        ' sum_k_daramad is summed from the same column as q1.
+        rptDocument_8.SetParameterValue("sum_k_daramad", sum_k_daramad)
         ' sum_j is built from the spending queries, not from the revenue shares.
         rptDocument_8.SetParameterValue("sum_j", c1Sum + c2)
         rptDocument_8.SetParameterValue("sum_o", k)
