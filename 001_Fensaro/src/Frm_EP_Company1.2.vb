@@ -12,16 +12,16 @@ Partial Public Class Frm_EP_Company1
         dt = New DataTable
         dt = modPublic.objDbfunctions.FunQry_Sys(" select * from FrmFlagShow where FrmName='Frm_main'  and   CodeKarbar <>'" & SqlLiteral(Frm_vorod.t1.Text.Trim) & "'  ", DataType.DataTable)
         If dt.Rows.Count > 0 Then
-            Dim k1 As String, k2 As Integer
-            k1 = ""
+            Dim karbaran As String, k2 As Integer
+            karbaran = ""
             For k2 = 0 To dt.Rows.Count - 1
                 If k2 = 0 Then
-                    k1 = Trim(dt.Rows(k2)("NameKarbar").ToString)
+                    karbaran = Trim(dt.Rows(k2)("NameKarbar").ToString)
                 Else
-                    k1 = k1 & " / " & Trim(dt.Rows(k2)("NameKarbar").ToString)
+                    karbaran = karbaran & " / " & Trim(dt.Rows(k2)("NameKarbar").ToString)
                 End If
             Next
-            PmsgBox.ShowMessage(1, "نرم افزار فوق توسط کاربر " & k1 & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            PmsgBox.ShowMessage(1, "نرم افزار فوق توسط کاربر " & karbaran & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         End If
         If Trim(t0.Text) = "" Then
