@@ -97,10 +97,10 @@ Partial Public Class Frm_EP_Company1
                     db_show()
                     Exit Sub
                 End Try
-                Dim fileee As String
-                fileee = Frm_vorod.buffer & "\Data\" & t2.Text.Trim & "\*.*"
+                Dim dataFiles As String
+                dataFiles = Frm_vorod.buffer & "\Data\" & t2.Text.Trim & "\*.*"
                 Try
-                    FileSystem.Kill(fileee)
+                    FileSystem.Kill(dataFiles)
                 Catch ex As Exception
 
                 End Try
