@@ -113,7 +113,7 @@ Partial Public Class Frm_EP_Company1
 
                 db_show()
 
-                t0.Text = CType(0, String)
+                t0.Text = "0"
                 t0.Clear()
                 t7.Clear()
                 t8.Clear()
