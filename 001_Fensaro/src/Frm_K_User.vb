@@ -523,9 +523,9 @@ Public Class Frm_K_User
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات کاربر را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return
             End If
-            Dim dt3s As New DataTable
-            dt3s = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
-            If dt3s.Rows.Count > 0 Then
+            Dim dtDastrasiJadid As New DataTable
+            dtDastrasiJadid = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
+            If dtDastrasiJadid.Rows.Count > 0 Then
                 Frm_tarif_karbarDehyari1.ShowDialog()
                 Exit Sub
             End If
@@ -551,9 +551,9 @@ Public Class Frm_K_User
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات کاربر را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return
             End If
-            Dim dt41 As New DataTable
-            dt41 = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
-            If dt41.Rows.Count > 0 Then
+            Dim dtDastrasiJadid As New DataTable
+            dtDastrasiJadid = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
+            If dtDastrasiJadid.Rows.Count > 0 Then
                 Frm_tarif_karbarDehyari1.ShowDialog()
                 Exit Sub
             End If
@@ -580,9 +580,9 @@ Public Class Frm_K_User
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات کاربر را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return
             End If
-            Dim dt41 As New DataTable
-            dt41 = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
-            If dt41.Rows.Count > 0 Then
+            Dim dtDastrasiJadid As New DataTable
+            dtDastrasiJadid = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
+            If dtDastrasiJadid.Rows.Count > 0 Then
                 Frm_tarif_karbarDehyari1.ShowDialog()
                 Exit Sub
             End If
@@ -612,9 +612,9 @@ Public Class Frm_K_User
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات کاربر را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return
             End If
-            Dim dt41 As New DataTable
-            dt41 = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
-            If dt41.Rows.Count > 0 Then
+            Dim dtDastrasiJadid As New DataTable
+            dtDastrasiJadid = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
+            If dtDastrasiJadid.Rows.Count > 0 Then
                 Frm_tarif_karbarDehyari1.ShowDialog()
                 Exit Sub
             End If
@@ -648,9 +648,9 @@ Public Class Frm_K_User
                 Pmsgbox.ShowMessage(1, "لطفا اطلاعات کاربر را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Return
             End If
-            Dim dt41 As New DataTable
-            dt41 = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
-            If dt41.Rows.Count > 0 Then
+            Dim dtDastrasiJadid As New DataTable
+            dtDastrasiJadid = objDbfunctions.FunQry_Sys("select DastrasiKarbaranJadid  from shercat where DastrasiKarbaranJadid='1' ", ClsFunction.DataType.DataTable)
+            If dtDastrasiJadid.Rows.Count > 0 Then
                 Frm_tarif_karbarDehyari1.ShowDialog()
                 Exit Sub
             End If
