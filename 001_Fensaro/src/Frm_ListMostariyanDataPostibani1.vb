@@ -29,12 +29,12 @@ Public Class Frm_ListMostariyanDataPostibani1
     End Sub
     Private Sub db_m_show()
 
-        Dim tablee As New DataTable
-        Dim sele As New SqlDataAdapter("select * from Table_MoshtariyanPoshtibaniDate where Idkarbar=@Idkarbar order by DateP  DESC  ", cone)
+        Dim dt As New DataTable
+        Dim da As New SqlDataAdapter("select * from Table_MoshtariyanPoshtibaniDate where Idkarbar=@Idkarbar order by DateP  DESC  ", cone)
         ' Val turns a non-numeric customer id into 0, so the list comes back empty instead of
         ' failing.
-        sele.SelectCommand.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
-        sele.Fill(tablee)
+        da.SelectCommand.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
+        da.Fill(dt)
         DataGridView1.RootTable.FilterCondition = Nothing
         DataGridView1.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False
 
@@ -48,7 +48,7 @@ Public Class Frm_ListMostariyanDataPostibani1
 
         End Try
 
-        DataGridView1.DataSource = tablee
+        DataGridView1.DataSource = dt
         ' Columns are bound by index. DataGridView1_CurrentCellChanged reads cells 0, 1 and 2 in
         ' this same order.
         DataGridView1.RootTable.Columns(0).DataMember = "DateP"
