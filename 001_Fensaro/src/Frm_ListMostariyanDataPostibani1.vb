@@ -98,17 +98,17 @@ Public Class Frm_ListMostariyanDataPostibani1
             Me.t2.Focus()
             Exit Sub
         ElseIf ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
-            Dim tabe As New DataTable
+            Dim dt As New DataTable
             ' An id of 0 or one deleted meanwhile returns no row, which falls through to an
             ' insert.
-            Dim selee As New SqlDataAdapter("select Id from Table_MoshtariyanPoshtibaniDate where   Idkarbar=@Idkarbar and id =@id  ", cone)
-            selee.SelectCommand.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
-            selee.SelectCommand.Parameters.AddWithValue("@id", CStr(id))
-            selee.Fill(tabe)
+            Dim da As New SqlDataAdapter("select Id from Table_MoshtariyanPoshtibaniDate where   Idkarbar=@Idkarbar and id =@id  ", cone)
+            da.SelectCommand.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
+            da.SelectCommand.Parameters.AddWithValue("@id", CStr(id))
+            da.Fill(dt)
             Dim insert As New SqlCommand
             insert.CommandType = CommandType.Text
             insert.Connection = cone
-            If tabe.Rows.Count < 1 Then
+            If dt.Rows.Count < 1 Then
                 insert.CommandText = "insert into Table_MoshtariyanPoshtibaniDate( Idkarbar," & _
                                         " NameKarbar, DateP" & _
                                         ")values(@Idkarbar, @NameKarbar, @DateP)"
