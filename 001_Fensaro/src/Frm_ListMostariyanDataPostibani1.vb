@@ -137,10 +137,10 @@ Public Class Frm_ListMostariyanDataPostibani1
         Else
             Dim tabel As New DataTable()
             If ShowMessage(1, "آیا می خواهید ردیف انتخابی حذف شود", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
-                Dim cmmm As New SqlCommand("delete from Table_MoshtariyanPoshtibaniDate where   Idkarbar=@Idkarbar and id =@id   ", cone)
-                cmmm.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
-                cmmm.Parameters.AddWithValue("@id", CStr(id))
-                cmmm.ExecuteNonQuery()
+                Dim cmd As New SqlCommand("delete from Table_MoshtariyanPoshtibaniDate where   Idkarbar=@Idkarbar and id =@id   ", cone)
+                cmd.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
+                cmd.Parameters.AddWithValue("@id", CStr(id))
+                cmd.ExecuteNonQuery()
                 reset()
             End If
         End If
