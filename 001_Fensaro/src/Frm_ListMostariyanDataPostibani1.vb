@@ -135,7 +135,6 @@ Public Class Frm_ListMostariyanDataPostibani1
             Me.t1.Focus()
             Exit Sub
         Else
-            Dim tabel As New DataTable()
             If ShowMessage(1, "آیا می خواهید ردیف انتخابی حذف شود", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                 Dim cmd As New SqlCommand("delete from Table_MoshtariyanPoshtibaniDate where   Idkarbar=@Idkarbar and id =@id   ", cone)
                 cmd.Parameters.AddWithValue("@Idkarbar", CStr(Val(Frm_ListMostariyan.TId.Text)))
