@@ -219,9 +219,9 @@ Partial Public Class Frm_main
                         da.Fill(dt)
                     Catch ex As Exception
                         Dim ctext As String = " Backup Database " & dbName & " to Disk='" & Replace(PatchBK, "'", "''") & "' " & Compression_S
-                        Dim cmtrf As New SqlCommand(ctext, con)
-                        cmtrf.CommandTimeout = 1000000000
-                        cmtrf.ExecuteNonQuery()
+                        Dim cmdFull As New SqlCommand(ctext, con)
+                        cmdFull.CommandTimeout = 1000000000
+                        cmdFull.ExecuteNonQuery()
                     End Try
 
                 End If
