@@ -185,7 +185,6 @@ Partial Public Class Frm_main
                 Dim dbName As String = "[" & Replace(Trim(shercat.Rows(0)(0).ToString), "]", "]]") & "]"
 
                 Dim cmd As New SqlCommand
-                Dim objct As Object = Nothing
                 cmd.CommandTimeout = 1000000000
 
                 If NoeBakup = 1 Then
@@ -231,7 +230,6 @@ Partial Public Class Frm_main
                 ' full backup, and any failure is ignored so closing goes on.
                 If set_narmafzar.SystemAV = True Then
                     Dim cmdAnbar As New SqlCommand
-                    Dim objct2 As Object = Nothing
                     cmdAnbar.CommandTimeout = 1000000000
                     cmdAnbar = New SqlCommand(" Backup Database [" & Replace(DatabaseNameAnbar, "]", "]]") & "] to Disk='" & Replace(PatchBK2, "'", "''") & "' " & Compression_S, con)
                     Try
