@@ -101,7 +101,6 @@ Partial Public Class Frm_main
                 ' The warehouse database is backed up only when SystemAV is set.
                 If SystemAV = True Then
                     Dim cmd As New SqlCommand
-                    Dim sdr As Object = Nothing
                     cmd.CommandTimeout = 1000000000
                     ' The warehouse backup path comes from the chosen path by swapping the company
                     ' database name for DatabaseNameAnbar. String.Replace changes every
@@ -115,7 +114,6 @@ Partial Public Class Frm_main
                 ' 1.
                 Try
                     Dim cmd1 As New SqlCommand
-                    Dim sdr1 As Object = Nothing
                     cmd1.CommandTimeout = 1000000000
                     ' The DataKh database gets the same treatment. For example, with database_name
                     ' "Acc1", DataKh "Acc1Kh" and chosen file
