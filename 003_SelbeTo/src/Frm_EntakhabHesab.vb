@@ -95,10 +95,10 @@ Public Class Frm_EntakhabHesab
         ' Runs last, so its result replaces whatever the level queries loaded. Load forces level 3
         ' in this case.
         If Frm_GozareshTajmi.ComboBox8.SelectedIndex = 6 Then
-            Dim sqm As String
-            sqm = "  select DISTINCT  CodeH  as code,Name  as name ,CodeG as code_g,Codek as code_k,Codem as  code_m,Codet1 as  code_t,Codet2 as code_t2  from Coding where Sabt='0' and codet2>'0' and ((codeg=7 and codek<>3) or codeg=6) and (Salmali='" & id_salmali & "' )   "
-            sqm = sqm & " union  select DISTINCT  CodeH  as code,Name  as name ,CodeG as code_g,Codek as code_k,Codem as  code_m,Codet1 as  code_t,Codet2 as code_t2  from Coding where Sabt='0' and codet2='0' and  Codet1>'0'  and codeg=7 and codek=3  and (Salmali='" & id_salmali & "' )  order by code_g,code_k,code_m,code_t,code_t2 "
-            dt = objDbfunctions.FunQry(sqm, ClsFunction.DataType.DataTable)
+            Dim sql As String
+            sql = "  select DISTINCT  CodeH  as code,Name  as name ,CodeG as code_g,Codek as code_k,Codem as  code_m,Codet1 as  code_t,Codet2 as code_t2  from Coding where Sabt='0' and codet2>'0' and ((codeg=7 and codek<>3) or codeg=6) and (Salmali='" & id_salmali & "' )   "
+            sql = sql & " union  select DISTINCT  CodeH  as code,Name  as name ,CodeG as code_g,Codek as code_k,Codem as  code_m,Codet1 as  code_t,Codet2 as code_t2  from Coding where Sabt='0' and codet2='0' and  Codet1>'0'  and codeg=7 and codek=3  and (Salmali='" & id_salmali & "' )  order by code_g,code_k,code_m,code_t,code_t2 "
+            dt = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
         End If
 
         ' Cells 2 to 6 are read back as CodeG, CodeK, CodeM, CodeT1 and CodeT2 by the move
