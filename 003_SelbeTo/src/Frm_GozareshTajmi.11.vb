@@ -7,7 +7,7 @@ Partial Public Class Frm_GozareshTajmi
         Dim adp As New DataTable
         Dim dt As New DataTable
         Dim j1, k1, s1 As Double
-        Dim y As Integer = 1
+        Dim radif As Integer = 1
         Dim dss As New amar
         dss.Tables("tafrig").Rows.Clear()
         ' SetSelectDeh's village filter begins with "and"; since this query has no WHERE (the year
@@ -26,15 +26,15 @@ Partial Public Class Frm_GozareshTajmi
                 ' Columns 0-3 hold the income side (name, total, current share, development
                 ' share). Columns 4-7 stay empty here and are filled later by the expense side, so
                 ' both sides print on the same rows.
-                dss.Tables("tafrig").Rows.Add(Trim(adp.Rows(i).Item(0).ToString), Val(adp.Rows(i).Item(1).ToString), Val(adp.Rows(i).Item(2).ToString), Val(adp.Rows(i).Item(3).ToString), "", 0, 0, 0, y, Trim(adp.Rows(i).Item(4).ToString), "")
+                dss.Tables("tafrig").Rows.Add(Trim(adp.Rows(i).Item(0).ToString), Val(adp.Rows(i).Item(1).ToString), Val(adp.Rows(i).Item(2).ToString), Val(adp.Rows(i).Item(3).ToString), "", 0, 0, 0, radif, Trim(adp.Rows(i).Item(4).ToString), "")
                 j1 += Val(adp.Rows(i).Item(1).ToString)
                 k1 += Val(adp.Rows(i).Item(2).ToString)
                 s1 += Val(adp.Rows(i).Item(3).ToString)
-                y += 1
+                radif += 1
                 jamayedat_kol_daramad += Val(adp.Rows(i).Item(1).ToString)
             Next i
-            dss.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", j1, k1, s1, "", 0, 0, 0, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("جمع درآمدهاي عمومي دهياري", j1, k1, s1, "", 0, 0, 0, radif, "", "")
+            radif += 1
             ' SUM with no GROUP BY returns one row even when nothing matches; the NULL becomes ""
             ' and Val gives 0.
             adp = objDbfunctions.FunQry("select sum (mab_motamem_p) from budje_pishnahadi_hazinejari_show where   salmali=" & Val(set_data.id_salmali) & " " & ClsFunction.SetSelectDeh("budje_pishnahadi_hazinejari_show") & "", ClsFunction.DataType.DataTable)
@@ -54,13 +54,13 @@ Partial Public Class Frm_GozareshTajmi
             If adp.Rows.Count > 0 Then vam_kol = Val(adp.Rows(0).Item(0).ToString)
             ' Loan repayment adds to the current column and subtracts the same amount from the
             ' development column, so its row total is zero.
-            dss.Tables("tafrig").Rows.Add("بازپرداخت وام", 0, vam_kol, -vam_kol, "", 0, 0, 0, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("بازپرداخت وام", 0, vam_kol, -vam_kol, "", 0, 0, 0, radif, "", "")
+            radif += 1
             ' This moves what current income leaves after all current expenses into development.
             ' For example, a current share of 500 against expenses of 420 gives -80 current and
             ' +80 development.
-            dss.Tables("tafrig").Rows.Add("كمك اعتبارات جاري به عمراني", 0, -mostamar_j + vam, mostamar_j - vam, "", 0, 0, 0, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("كمك اعتبارات جاري به عمراني", 0, -mostamar_j + vam, mostamar_j - vam, "", 0, 0, 0, radif, "", "")
+            radif += 1
 
         End If
 
@@ -78,8 +78,8 @@ Partial Public Class Frm_GozareshTajmi
             dss.Tables("tafrig").Rows(0).Item(5) = eadi
             dss.Tables("tafrig").Rows(0).Item(7) = eadi
         Else
-            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات اداري", eadi, 0, eadi, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات اداري", eadi, 0, eadi, radif, "", "")
+            radif += 1
         End If
         adp = objDbfunctions.FunQry("select sum (mab_motamem_p) from budje_pishnahadi_hazinejari_show where code_g='7' and code_k='2'  and   salmali=" & Val(set_data.id_salmali) & " " & ClsFunction.SetSelectDeh("budje_pishnahadi_hazinejari_show") & "  group by code_g,code_k,salmali  ", ClsFunction.DataType.DataTable)
 
@@ -91,8 +91,8 @@ Partial Public Class Frm_GozareshTajmi
             dss.Tables("tafrig").Rows(1).Item(5) = khademat_rostaei
             dss.Tables("tafrig").Rows(1).Item(7) = khademat_rostaei
         Else
-            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات روستائي", khademat_rostaei, 0, khademat_rostaei, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه خدمات روستائي", khademat_rostaei, 0, khademat_rostaei, radif, "", "")
+            radif += 1
         End If
 
         If dss.Tables("tafrig").Rows.Count > 2 Then
@@ -101,8 +101,8 @@ Partial Public Class Frm_GozareshTajmi
             dss.Tables("tafrig").Rows(2).Item(6) = 0
             dss.Tables("tafrig").Rows(2).Item(7) = khademat_rostaei + eadi
         Else
-            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع اعتبارات جاري روستائي", khademat_rostaei + eadi, 0, khademat_rostaei + eadi, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع اعتبارات جاري روستائي", khademat_rostaei + eadi, 0, khademat_rostaei + eadi, radif, "", "")
+            radif += 1
         End If
 
 
@@ -110,8 +110,8 @@ Partial Public Class Frm_GozareshTajmi
             dss.Tables("tafrig").Rows(3).Item(4) = "وظيفه عمران روستائي"
             dss.Tables("tafrig").Rows(3).Item(5) = 0
         Else
-            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه عمران روستائي", 0, 0, 0, y, "", "")
-            y += 1
+            dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "وظيفه عمران روستائي", 0, 0, 0, radif, "", "")
+            radif += 1
         End If
         Dim rep_fish_gozaresh_my As New bodje_p_8
 
@@ -143,8 +143,8 @@ Partial Public Class Frm_GozareshTajmi
                         dss.Tables("tafrig").Rows(i + 4).Item(7) = Val(adp.Rows(i).Item(0).ToString)
                         dss.Tables("tafrig").Rows(i + 4).Item(10) = Trim(adp.Rows(i).Item(1).ToString)
                     Else
-                        dss.Tables("tafrig").Rows.Add("", 0, 0, 0, Trim(adp.Rows(i).Item(2).ToString), 0, Val(adp.Rows(i).Item(0).ToString), Val(adp.Rows(i).Item(0).ToString), y, "", Trim(adp.Rows(i).Item(1).ToString))
-                        y += 1
+                        dss.Tables("tafrig").Rows.Add("", 0, 0, 0, Trim(adp.Rows(i).Item(2).ToString), 0, Val(adp.Rows(i).Item(0).ToString), Val(adp.Rows(i).Item(0).ToString), radif, "", Trim(adp.Rows(i).Item(1).ToString))
+                        radif += 1
                     End If
                     jam_eatbar_omrani_rosta += Val(adp.Rows(i).Item(0).ToString)
                 End If
@@ -157,8 +157,8 @@ Partial Public Class Frm_GozareshTajmi
                 dss.Tables("tafrig").Rows(i + 4).Item(6) = jam_eatbar_omrani_rosta
                 dss.Tables("tafrig").Rows(i + 4).Item(7) = jam_eatbar_omrani_rosta
             Else
-                dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع كل اعتبارات عمراني روستا", 0, jam_eatbar_omrani_rosta, jam_eatbar_omrani_rosta, y, "", "")
-                y += 1
+                dss.Tables("tafrig").Rows.Add("", 0, 0, 0, "جمع كل اعتبارات عمراني روستا", 0, jam_eatbar_omrani_rosta, jam_eatbar_omrani_rosta, radif, "", "")
+                radif += 1
             End If
         End If
 
