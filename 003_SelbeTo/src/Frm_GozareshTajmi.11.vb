@@ -116,19 +116,19 @@ Partial Public Class Frm_GozareshTajmi
         Dim rep_fish_gozaresh_my As New bodje_p_8
 
         chap_samat = True
-        Dim sstr = ""
-        sstr = "SELECT     SUM(p_mt_etabar_pishnahadi),code_hm,name_m,code_m  FROM budje_pishnahadi_hazineomrani_manabetamin_show " & _
+        Dim sql = ""
+        sql = "SELECT     SUM(p_mt_etabar_pishnahadi),code_hm,name_m,code_m  FROM budje_pishnahadi_hazineomrani_manabetamin_show " & _
                   "  where   salmali=" & Val(set_data.id_salmali) & "   and code_g='7'  and code_k='3' " & ClsFunction.SetSelectDeh("budje_pishnahadi_hazineomrani_manabetamin_show") & " GROUP BY code_g, code_k, code_m, salmali ,code_hm,name_m         "
 
         ' The union adds a zero-amount row for each development heading under 7/3 that has no
         ' proposed credit, so every heading still appears.
-        sstr = sstr & "  union select DISTINCT  '0' ,code_hm , name_m ,code_m from serch_hasab" & _
+        sql = sql & "  union select DISTINCT  '0' ,code_hm , name_m ,code_m from serch_hasab" & _
                                      " where code_g='7' and code_k='3' and    salmali=" & Val(set_data.id_salmali) & "" & _
                                      "  and  (cast(code_g as nvarchar(10)) + '/' + cast(code_k as nvarchar(10)) + '/'+ cast(code_m as nvarchar(10)) ) not in (select  " & _
                                      "(cast(code_g as nvarchar(10)) + '/' + cast(code_k as nvarchar(10)) + '/' + cast(code_m as nvarchar(10)) )" & _
                                       " from budje_pishnahadi_hazineomrani_manabetamin_show where  salmali=" & Val(set_data.id_salmali) & "" & ClsFunction.SetSelectDeh("budje_pishnahadi_hazineomrani_manabetamin_show") & "" & _
                                      "  )  ORDER BY  code_m "
-        adp = objDbfunctions.FunQry(sstr, ClsFunction.DataType.DataTable)
+        adp = objDbfunctions.FunQry(sql, ClsFunction.DataType.DataTable)
         Dim jam_eatbar_omrani_rosta As Double = 0
         If adp.Rows.Count > 0 Then
             For i = 0 To adp.Rows.Count - 1
