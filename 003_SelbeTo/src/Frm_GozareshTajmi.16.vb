@@ -20,7 +20,6 @@ Partial Public Class Frm_GozareshTajmi
         Dim dtku As New DataTable
         Dim dtcp As New DataTable
         Dim noesabt As String
-        Dim nee As String
         Dim wher As String = ""
         dtselect = objDbfunctions.FunQry("select top(1) id from dehyariShow where  Id='" & IdDeh & "' and SabtDy='1'  ", DataType.DataTable)
         If dtselect.Rows.Count > 0 Then
@@ -55,7 +54,6 @@ Partial Public Class Frm_GozareshTajmi
         ' Columns 0 to 4 are read by index in the queries below, so this select order must not
         ' change. Only name_dy is read by name.
         dtselect = objDbfunctions.FunQrychekad(" select distinct  code_a, code_sh, code_b, code_da, code_dy, name_dy from dehyari  where sabt=1   ", DataType.DataTable)
-        nee = ""
 
 
         If dtselect.Rows.Count > 0 Then
