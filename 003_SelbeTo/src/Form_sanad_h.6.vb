@@ -54,7 +54,7 @@ Partial Public Class Form_sanad_h
                 command.Parameters.AddWithValue("@mab_bad", CDec(dt.Rows(i)(10).ToString()))
                 command.Parameters.AddWithValue("@mab_bas", CDec(dt.Rows(i)(11).ToString()))
                 command.Parameters.AddWithValue("@code_h_m", Trim(dt.Rows(i)(12).ToString()))
-                command.Parameters.AddWithValue("@shomare", CInt(0))
+                command.Parameters.AddWithValue("@shomare", 0)
 
                 ' The scope codes come from the form, not from the source row, so copied rows land
                 ' in the current voucher's year and codes.
