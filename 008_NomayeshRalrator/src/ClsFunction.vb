@@ -165,8 +165,8 @@ Public Class ClsFunction
     Public Shared Sub KillAll(ByVal strDirectory As String)
         ' A path ending in "\*.*" deletes every file directly in that folder, without subfolders.
         If strDirectory.Contains("*") Then
-            Dim str1 As String = strDirectory.Replace("\*.*", "")
-            For Each fil_ In My.Computer.FileSystem.GetFiles(str1)
+            Dim folder As String = strDirectory.Replace("\*.*", "")
+            For Each fil_ In My.Computer.FileSystem.GetFiles(folder)
                 ' Deletion bypasses the Recycle Bin, and cancelling the dialog leaves the
                 ' remaining files.
                 My.Computer.FileSystem.DeleteFile(fil_, _
