@@ -117,13 +117,13 @@ Partial Public Class Form_sanad_h
         ' text for too large is returned.
         Smn = Trim(Str(Number))
         Dim i, j As Byte
-        Dim Long1 As Byte
-        Long1 = Len(Smn)
-        If Long1 > 15 Then
+        Dim tedad_ragham As Byte
+        tedad_ragham = Len(Smn)
+        If tedad_ragham > 15 Then
             Adad = "بسیار بزرگ"
             Exit Function
         End If
-        For i = 1 To 15 - Long1
+        For i = 1 To 15 - tedad_ragham
             Smn = "0" & Smn
         Next i
         ' From 13 digits up, the fifth pass starts Mid below position 1, so Mid throws and the
@@ -133,7 +133,7 @@ Partial Public Class Form_sanad_h
             ' Temp(4) holds digits 10-12, the thousands group, and the last three digits are never
             ' read here. For "1234000" this gives Temp(3) = 1 and Temp(4) = 234, read as one
             ' million and 234 thousand.
-            For i = 1 To Int(Long1 / 3 + 0.99)
+            For i = 1 To Int(tedad_ragham / 3 + 0.99)
                 Temp(5 - i) = Val(Mid(Smn, 3 * (4 - i) + 1, 3))
             Next i
         Catch ex As Exception
@@ -172,8 +172,8 @@ Partial Public Class Form_sanad_h
         Dim Smn As String = ""
         Dim i As Long
         Dim arr(2) As Byte
-        Dim Long1 As Long
-        Long1 = Len(Trim(Str(Number)))
+        Dim tedad_ragham As Long
+        tedad_ragham = Len(Trim(Str(Number)))
         If Number = 0 Then
             Three = ""
             Exit Function
@@ -185,13 +185,13 @@ Partial Public Class Form_sanad_h
         ' arr holds hundreds, tens and units digits. Shorter numbers are left-padded with zeros so
         ' that arr(2) is always the units digit. Input must be 0 to 999, or the index goes below
         ' zero.
-        If Long1 = 2 Then arr(0) = 0
-        If Long1 = 1 Then
+        If tedad_ragham = 2 Then arr(0) = 0
+        If tedad_ragham = 1 Then
             arr(0) = 0
             arr(1) = 0
         End If
-        For i = 1 To Long1
-            arr(2 - i + 1) = Mid(Trim(Str(Number)), Long1 - i + 1, 1)
+        For i = 1 To tedad_ragham
+            arr(2 - i + 1) = Mid(Trim(Str(Number)), tedad_ragham - i + 1, 1)
         Next i
         ''''Factor Seri aval tou dar hale sade khaniist
         Select Case arr(0)
@@ -281,7 +281,7 @@ Partial Public Class Form_sanad_h
         End If
         ' Every tens and units word starts with the three characters " و ". With fewer than three
         ' digits there is no hundreds word, so that prefix is cut: 25 gives "بیست و پنج".
-        Smn = IIf(Long1 < 3, Mid(Smn, 4, Len(Smn) - 3), Smn)
+        Smn = IIf(tedad_ragham < 3, Mid(Smn, 4, Len(Smn) - 3), Smn)
         Three = Smn
     End Function
     Public Function tabdel_harf() As String
