@@ -34,7 +34,7 @@ public class RegisteredVillage
 
 public partial class JobTests : IClassFixture<RegisteredVillage>
 {
-    // J2: a lookup list (education), two entries through its ribbon command and Save.
+    // A lookup list (education), two entries through its ribbon command and Save.
     [Fact]
     public void LookupEntriesAreSavedUnderTheirList()
     {
@@ -72,7 +72,7 @@ public partial class JobTests
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
     }
 
-    /// <summary>The village's relations and two households (J2, J3 through their forms), once.</summary>
+    /// <summary>The village's relations and two households (through their forms), once.</summary>
     static void People(Frm_main1 main)
     {
         if (Sql("select * from Table_ER_Khanevar_Afrad where code_dy=@p0", RegisteredVillage.CodeDy).Rows.Count > 0) return;
@@ -87,7 +87,7 @@ public partial class JobTests
         Household(main, "کوچه باغ", new[] { "حسن", "کریمی", "0076543210", "1", "09120000003" });
     }
 
-    // J3: two households, the first with two members, through the register and its members window.
+    // Two households, the first with two members, through the register and its members window.
     [Fact]
     public void HouseholdsAreRegisteredWithTheirMembers()
     {
@@ -109,7 +109,7 @@ public partial class JobTests
         return Sql(sql, args).Rows.Cast<DataRow>().Select(r => string.Join(" ", r.ItemArray.Select(x => x.ToString().Trim()))).ToArray();
     }
 
-    /// <summary>Entries of a lookup list through its ribbon command (J2).</summary>
+    /// <summary>Entries of a lookup list through its ribbon command.</summary>
     static void Lookup(Frm_main1 main, string command, params string[] names)
     {
         Command(main, command);
@@ -121,7 +121,7 @@ public partial class JobTests
         }
     }
 
-    // J6: two machines of a resident, with their plate numbers in three parts.
+    // Two machines of a resident, with their plate numbers in three parts.
     [Fact]
     public void EquipmentIsRegisteredForItsOwnerWithItsPlate()
     {
@@ -143,7 +143,7 @@ public partial class JobTests
         Assert.Equal(new[] { "1 1 2 12,ب,345", "2 2 2 67,ج,890" }, Rows("select Id, Noe, LastName, Shomare from Table_ER_Adavat where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 
-    // J7: two business licences of a resident.
+    // Two business licences of a resident.
     [Fact]
     public void BusinessLicencesAreRegisteredForTheirHolder()
     {
@@ -164,7 +164,7 @@ public partial class JobTests
         Assert.Equal(new[] { "1 1 2 1 101", "2 2 2 1 102" }, Rows("select Id, NoeSenf, LastName, Name, ShomareParvane from Table_ER_Parvane where code_dy=@p0 order by Id", RegisteredVillage.CodeDy));
     }
 
-    // J8: two blocks, and two sub-blocks of the first (chosen by double-clicking it).
+    // Two blocks, and two sub-blocks of the first (chosen by double-clicking it).
     [Fact]
     public void BlocksAndTheirSubBlocksAreRegistered()
     {
@@ -192,7 +192,7 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>
-    /// Two lands of a resident through the land register (J4), once: the first with a well and a deed
+    /// Two lands of a resident through the land register, once: the first with a well and a deed
     /// shared with another resident, chosen in the person picker; the second with a six-dang deed.
     /// </summary>
     static void Lands(Frm_main1 main)
@@ -242,7 +242,7 @@ public partial class JobTests
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
     }
 
-    // J4: two lands of a resident; the first with a well and a deed shared with another resident,
+    // Two lands of a resident; the first with a well and a deed shared with another resident,
     // chosen in the person picker.
     [Fact]
     public void LandsAreRegisteredWithTheirWellAndDeed()
@@ -257,7 +257,7 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>
-    /// The levies through their definitions (J10): a levy of a fixed yearly amount and a levy by
+    /// The levies through their definitions: a levy of a fixed yearly amount and a levy by
     /// formula (fence length times the levy coefficient times 100); each gets its rule on the second tab.
     /// </summary>
     static void Levies(Frm_main1 main)
@@ -299,7 +299,7 @@ public partial class JobTests
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
     }
 
-    // J10: two levies, one of a fixed amount and one by a formula built from the coefficient list.
+    // Two levies, one of a fixed amount and one by a formula built from the coefficient list.
     [Fact]
     public void LeviesAreDefinedWithTheirRulesAndFormula()
     {
@@ -315,7 +315,7 @@ public partial class JobTests
 {
     /// <summary>
     /// The refuse levy (150000 a year) run over a year for the two residents the people window
-    /// lists, all chosen at once (its bulk copy), stored and computed (J11), once.
+    /// lists, all chosen at once (its bulk copy), stored and computed, once.
     /// </summary>
     static void GroupRun(Frm_main1 main)
     {
@@ -335,8 +335,8 @@ public partial class JobTests
         Click(form, "MohasebeButton");
     }
 
-    // J11: a group run of the refuse levy for the village's three residents; the resident with an
-    // unpaid opening balance of that levy (J14) carries it on his bill.
+    // A group run of the refuse levy for the village's three residents; the resident with an
+    // unpaid opening balance of that levy carries it on his bill.
     [Fact]
     public void GroupLevyRunBillsEveryResident()
     {
@@ -348,7 +348,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J11: the bill lines of a group run (a second run of the refuse levy, deleted at the end, as the
+    // The bill lines of a group run (a second run of the refuse levy, deleted at the end, as the
     // other jobs read the first): a discount typed on the second resident's line is stored on that
     // line alone, a discount over the line's levy and arrears is refused, and deleting that line
     // (the grid's row menu) removes it alone.
@@ -414,7 +414,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J23: the support user (code 110) releases the edit locks of a household and a lookup entry
+    // The support user (code 110) releases the edit locks of a household and a lookup entry
     // open for editing (the edits are then saved), then deletes the village's data.
     [Fact]
     public void SupportUserReleasesLocksAndDeletesTheVillagesData()
@@ -440,7 +440,7 @@ public partial class JobTests
         Assert.Empty(Rows("select Id from Table_ER_Khanevar where code_dy=@p0 union all select Id from Table_ER_Khanevar_Afrad where code_dy=@p0 union all select Id from Table_EP_Tarif where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 
-    // J22: the support user's permit print settings, saved through their window.
+    // The support user's permit print settings, saved through their window.
     [Fact]
     public void PermitPrintSettingsAreSaved()
     {
@@ -455,7 +455,7 @@ public partial class JobTests
         Assert.Equal(new[] { "True False True 2001" }, Rows("select TakF1, TakF2, N_A4, Serial_Parvane from Table_Setting where N_A5=0"));
     }
 
-    // J24: the about window, closed with Escape.
+    // The about window, closed with Escape.
     [Fact]
     public void AboutWindowShowsTheVersionAndClosesWithEscape()
     {
@@ -478,7 +478,7 @@ public partial class JobTests
         Invoke(grid, "OnCellEndEdit", new DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex));
     }
 
-    /// <summary>Two opening balances of a resident (refuse and fence levies), typed into the grid (J14), once.</summary>
+    /// <summary>Two opening balances of a resident (refuse and fence levies), typed into the grid, once.</summary>
     static void OpeningBalances(Frm_main1 main)
     {
         People(main);
@@ -502,7 +502,7 @@ public partial class JobTests
         Answering(DialogResult.Yes, () => Click(form, "SaveButton"));
     }
 
-    // J14: two opening balances of a resident (refuse and fence levies), typed into the grid.
+    // Two opening balances of a resident (refuse and fence levies), typed into the grid.
     [Fact]
     public void OpeningBalancesAreEnteredInTheGrid()
     {
@@ -514,8 +514,8 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J15: the residents' balances add the group levy to what each billed resident owes (with his opening
-    // balances where J14 entered them), and the ledger of one of them shows the levy.
+    // The residents' balances add the group levy to what each billed resident owes (with his opening
+    // balances where the opening-balance test entered them), and the ledger of one of them shows the levy.
     [Fact]
     public void BalancesAndLedgerShowTheGroupLevy()
     {
@@ -542,7 +542,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    /// <summary>The fence levy's coefficient (B) for the village's group 0 and another group, through the coefficient lists (J9), once.</summary>
+    /// <summary>The fence levy's coefficient (B) for the village's group 0 and another group, through the coefficient lists, once.</summary>
     static Frm_AR_Am_Arse_Darsad1 Coefficients(Frm_main1 main)
     {
         Command(main, "buttonCommand53");
@@ -560,7 +560,7 @@ public partial class JobTests
         return form;
     }
 
-    // J9: the fence levy's coefficients of two groups, entered in its list, the first copied to the
+    // The fence levy's coefficients of two groups, entered in its list, the first copied to the
     // second village; a table of building values, opened from its list, with the value of two
     // building types.
     [Fact]
@@ -599,7 +599,7 @@ public partial class JobTests
             Rows("select a.Name, t.Name, d.Mablagh from Table_AR_Am_Ayan_Daftarche d join Table_AR_Am_Ayan a on a.Id=d.CodeArzesh and a.code_dy=d.code_dy join Table_EP_Tarif t on t.Id=d.NoeSakhteman and t.code_dy=d.code_dy and t.FormName=N'نوع ساختمان' where d.code_dy=@p0 order by d.Id", RegisteredVillage.CodeDy));
     }
 
-    // J9: a building permit levy's list, and two coefficients of it, the second from a later
+    // A building permit levy's list, and two coefficients of it, the second from a later
     // date: declined at the question, it leaves the first open-ended.
     [Fact]
     public void DecliningALaterPermitCoefficientKeepsTheEarlierOneOpen()
@@ -622,7 +622,7 @@ public partial class JobTests
         Assert.Equal(new[] { "1409/01/01 " }, Rows("select DateAs, DateTa from Table_ER_ZarayebParvane where code_dy=@p0", RegisteredVillage.CodeDy));
     }
 
-    // J9: a fence levy's list whose name is longer than the title holds opens with the name's first
+    // A fence levy's list whose name is longer than the title holds opens with the name's first
     // 50 characters as its title.
     [Fact]
     public void ALongListNameIsCutToFiftyCharactersInTheTitle()
@@ -656,7 +656,7 @@ public partial class JobTests
 
     /// <summary>
     /// The individual levy window (ribbon) on the fence levy, picked from the levy list; the fence
-    /// levy of two residents, each by the length of their fence (J12), once.
+    /// levy of two residents, each by the length of their fence, once.
     /// </summary>
     static Frm_AR_MohasebeFardi FenceLevies(Frm_main1 main)
     {
@@ -679,7 +679,7 @@ public partial class JobTests
         return form;
     }
 
-    // J12: the fence levy of two residents, each by the length of their fence (L * B * 100, B = 5).
+    // The fence levy of two residents, each by the length of their fence (L * B * 100, B = 5).
     [Fact]
     public void IndividualFenceLevyFollowsTheLengthEntered()
     {
@@ -691,7 +691,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J5: a public and a private premises, each with a resident in charge, its type and the owner's
+    // A public and a private premises, each with a resident in charge, its type and the owner's
     // land (the resident's second land, from the land picker: by the last name typed, then by F1);
     // each record loaded again shows its type names and the owner's land.
     [Fact]
@@ -732,7 +732,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J20: a civil project with two helpers and a visit, through the project form's helper and visit windows.
+    // A civil project with two helpers and a visit, through the project form's helper and visit windows.
     [Fact]
     public void ProjectIsRegisteredWithItsHelpersAndVisits()
     {
@@ -769,7 +769,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J19: two council meetings through the new-meeting window; the meetings list shows them and opens one,
+    // Two council meetings through the new-meeting window; the meetings list shows them and opens one,
     // whose date is then changed.
     [Fact]
     public void MeetingsAreHeldAndListed()
@@ -803,7 +803,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J21: a text to two residents reaches the SMS service on this machine, is recorded in the
+    // A text to two residents reaches the SMS service on this machine, is recorded in the
     // vendor's database against the customer's credit (which the customer bought: the test sets it),
     // and the sent-SMS report lists it.
     [Fact]
@@ -851,7 +851,7 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>
-    /// Two residents' issuing forms of one kind (ribbon "فرم های صدور پروانه", J17), each written in
+    /// Two residents' issuing forms of one kind (ribbon "فرم های صدور پروانه"), each written in
     /// Word from its template and saved; gives the forms' window.
     /// </summary>
     static Frm_parvaneForm1 PermitPapers(Frm_main1 main, int kind)
@@ -871,7 +871,7 @@ public partial class JobTests
         return form;
     }
 
-    // J17: two land-ownership certificates (issuing forms) written in Word from their template and
+    // Two land-ownership certificates (issuing forms) written in Word from their template and
     // stored with the document; the second one's document is opened again and printed to PDF.
     [Fact]
     public void PermitFormsAreStoredWithTheirDocument()
@@ -902,7 +902,7 @@ public partial class JobTests
 public partial class JobTests
 {
     /// <summary>
-    /// Two building permits (J16), once, through the permits list (ribbon "پروانه ساختمانی"): each
+    /// Two building permits, once, through the permits list (ribbon "پروانه ساختمانی"): each
     /// for the owner of one of the two lands, picked from the land register; gives the list.
     /// </summary>
     static Frm_parvaneA Permits(Frm_main1 main)
@@ -926,7 +926,7 @@ public partial class JobTests
         return list;
     }
 
-    // J16: two building permits from the permits list, each owner picked from the land register
+    // Two building permits from the permits list, each owner picked from the land register
     // (one land each); the list shows them, opens the second and prints its certificate.
     [Fact]
     public void BuildingPermitsAreIssuedForTheLandsOwner()
@@ -955,7 +955,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J18: the permit statistics count this year's permit requests and permits of the village; the
+    // The permit statistics count this year's permit requests and permits of the village; the
     // steps report lists each person's issuing forms with the permit issued to him.
     [Fact]
     public void PermitReportsCountRequestsAndPermits()
@@ -979,7 +979,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J1: the village button of the ribbon opens the village list; the village chosen there (with its
+    // The village button of the ribbon opens the village list; the village chosen there (with its
     // fiscal year of this year) is the one the registers work on: the second village, then the first.
     [Fact]
     public void VillageIsChosenFromTheVillageList()
@@ -1002,7 +1002,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J1: the year button of the ribbon opens the village's fiscal years; the year chosen there is the
+    // The year button of the ribbon opens the village's fiscal years; the year chosen there is the
     // one the registers work on, and the ribbon shows it: next year, then this year again.
     [Fact]
     public void FiscalYearIsChosenFromTheYearList()
@@ -1027,7 +1027,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J13: two receipts of a resident's fence levy (his levy picked in the levy's list, its receipts
+    // Two receipts of a resident's fence levy (his levy picked in the levy's list, its receipts
     // button), each paid into the village's bank account, which the ribbon's bank settings define
     // (a bank, then its account with the bank picked by F1); the receipts list shows both.
     [Fact]
@@ -1080,7 +1080,7 @@ public partial class JobTests
 
 public partial class JobTests
 {
-    // J22: the village's first and second signatories through the ribbon's 'امضاکنندگان', which opens
+    // The village's first and second signatories through the ribbon's 'امضاکنندگان', which opens
     // the settings on their tab; a second opening lists both.
     [Fact]
     public void SignatoriesAreSavedAndListedAgain()
