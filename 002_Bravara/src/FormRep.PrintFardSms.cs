@@ -85,14 +85,14 @@ namespace Bravara
 
 
         // The amount due is MablaghAvarez + Moavaghe - Takhfif + BedehiGabli - TalabGabli, taken
-        // from the first matching row. If no row matches, gety stays "0" and googhi stays empty.
+        // from the first matching row. If no row matches, mablagh stays "0" and googhi stays empty.
         dt1 = QueryTable(" select   a.MablaghAvarez+a.Moavaghe-a.Takhfif+a.BedehiGabli-a.TalabGabli,b.DateMohasebe   from     Table_AR_Mohasebe as b INNER JOIN  Table_AR_Mohasebe_ZirList as a ON b.code_dy = a.code_dy AND b.Id = a.IdMohasebe where   a.code_dy=@p0  and a.IdMohasebe=@p1 and a.Id=@p2 and  b.IdAvarez=@p3 ", Iddehyari, CodeListAvarez.Trim(), CodeZirlistAvarez, NoeAvarez);
 
-        string gety = "0";
+        string mablagh = "0";
         string googhi = ""; ;
         if (dt1.Rows.Count > 0)
         {
-             gety = ClsFunction.Val(dt1.Rows[0][0].ToString()).ToString();
+             mablagh = ClsFunction.Val(dt1.Rows[0][0].ToString()).ToString();
               googhi = dt1.Rows[0][1].ToString();
         }
 
@@ -123,24 +123,24 @@ namespace Bravara
 
         // The last three digits of the amount are dropped, so 1234567 becomes "1234". An amount of
         // three digits or fewer is kept as it is.
-        if (gety.Length > 3)
+        if (mablagh.Length > 3)
         {
-            gety = gety.Substring(0, gety.Length - 3);
+            mablagh = mablagh.Substring(0, mablagh.Length - 3);
         }
 
-        // gety2 keeps the length from before padding. This keeps the loop bound fixed while gety
+        // mablaghAval keeps the length from before padding. This keeps the loop bound fixed while mablagh
         // grows. "1234" gets four zeros and becomes "00001234".
-        string gety2 = gety;
-        if (gety2.Length < 8)
+        string mablaghAval = mablagh;
+        if (mablaghAval.Length < 8)
         {
 
 
             // Pads to exactly 8 digits. An amount already longer than 8 digits is not cut, so
             // baze1 grows longer.
-            for (int y = 0; y < 8 - gety2.Length; y++)
+            for (int y = 0; y < 8 - mablaghAval.Length; y++)
             {
 
-                gety = "0" + gety;
+                mablagh = "0" + mablagh;
 
             }
         }
@@ -154,7 +154,7 @@ namespace Bravara
 
         // baze1 is the 8-digit amount followed by "1" and "12". Its own mod-11 check digit is then
         // appended.
-        string baze1 = gety + Barcod2 + Barcod3;
+        string baze1 = mablagh + Barcod2 + Barcod3;
 
 
         int i = 0;
@@ -302,25 +302,25 @@ namespace Bravara
                 tm = 11 - tm;
             baze = baze + tm;
 
-            string gety = "0";
+            string mablagh = "0";
             if (dt.Rows.Count > 0)
-                gety = ClsFunction.Val(dt.Rows[0][0].ToString()).ToString();
+                mablagh = ClsFunction.Val(dt.Rows[0][0].ToString()).ToString();
 
 
-            if (gety.Length > 3)
+            if (mablagh.Length > 3)
             {
-                gety = gety.Substring(0, gety.Length - 3);
+                mablagh = mablagh.Substring(0, mablagh.Length - 3);
             }
 
-            string gety2 = gety;
-            if (gety2.Length < 8)
+            string mablaghAval = mablagh;
+            if (mablaghAval.Length < 8)
             {
 
 
-                for (int y = 0; y < 8 - gety2.Length; y++)
+                for (int y = 0; y < 8 - mablaghAval.Length; y++)
                 {
 
-                    gety = "0" + gety;
+                    mablagh = "0" + mablagh;
 
                 }
             }
@@ -332,7 +332,7 @@ namespace Bravara
 
 
 
-            string baze1 = gety + Barcod2 + Barcod3;
+            string baze1 = mablagh + Barcod2 + Barcod3;
 
 
             int i = 0;
@@ -444,25 +444,25 @@ namespace Bravara
                 tm = 11 - tm;
             baze = baze + tm;
 
-            string gety = "0";
+            string mablagh = "0";
             if (dt.Rows.Count > 0)
-                gety = ClsFunction.Val(dt.Rows[0][0].ToString()).ToString();
+                mablagh = ClsFunction.Val(dt.Rows[0][0].ToString()).ToString();
 
 
-            if (gety.Length > 3)
+            if (mablagh.Length > 3)
             {
-                gety = gety.Substring(0, gety.Length - 3);
+                mablagh = mablagh.Substring(0, mablagh.Length - 3);
             }
 
-            string gety2 = gety;
-            if (gety2.Length < 8)
+            string mablaghAval = mablagh;
+            if (mablaghAval.Length < 8)
             {
 
 
-                for (int y = 0; y < 8 - gety2.Length; y++)
+                for (int y = 0; y < 8 - mablaghAval.Length; y++)
                 {
 
-                    gety = "0" + gety;
+                    mablagh = "0" + mablagh;
 
                 }
             }
@@ -474,7 +474,7 @@ namespace Bravara
 
 
 
-            string baze1 = gety + Barcod2 + Barcod3;
+            string baze1 = mablagh + Barcod2 + Barcod3;
 
 
             int i = 0;
@@ -670,22 +670,22 @@ namespace Bravara
                 tm = 11 - tm;
             baze = baze + tm;
 
-            string gety = "0";
-            gety = ClsFunction.Val(Mablagh_Kol.ToString()).ToString();
-            if (gety.Length > 3)
+            string mablagh = "0";
+            mablagh = ClsFunction.Val(Mablagh_Kol.ToString()).ToString();
+            if (mablagh.Length > 3)
             {
-                gety = gety.Substring(0, gety.Length - 3);
+                mablagh = mablagh.Substring(0, mablagh.Length - 3);
             }
 
-            string gety2 = gety;
-            if (gety2.Length < 8)
+            string mablaghAval = mablagh;
+            if (mablaghAval.Length < 8)
             {
 
 
-                for (int y = 0; y < 8 - gety2.Length; y++)
+                for (int y = 0; y < 8 - mablaghAval.Length; y++)
                 {
 
-                    gety = "0" + gety;
+                    mablagh = "0" + mablagh;
 
                 }
             }
@@ -697,7 +697,7 @@ namespace Bravara
 
 
 
-            string baze1 = gety + Barcod2 + Barcod3;
+            string baze1 = mablagh + Barcod2 + Barcod3;
 
 
             int i = 0;
