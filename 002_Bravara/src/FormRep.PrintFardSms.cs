@@ -85,23 +85,23 @@ namespace Bravara
 
 
         // The amount due is MablaghAvarez + Moavaghe - Takhfif + BedehiGabli - TalabGabli, taken
-        // from the first matching row. If no row matches, mablagh stays "0" and googhi stays empty.
+        // from the first matching row. If no row matches, mablagh stays "0" and DateMohasebe stays empty.
         dt1 = QueryTable(" select   a.MablaghAvarez+a.Moavaghe-a.Takhfif+a.BedehiGabli-a.TalabGabli,b.DateMohasebe   from     Table_AR_Mohasebe as b INNER JOIN  Table_AR_Mohasebe_ZirList as a ON b.code_dy = a.code_dy AND b.Id = a.IdMohasebe where   a.code_dy=@p0  and a.IdMohasebe=@p1 and a.Id=@p2 and  b.IdAvarez=@p3 ", Iddehyari, CodeListAvarez.Trim(), CodeZirlistAvarez, NoeAvarez);
 
         string mablagh = "0";
-        string googhi = ""; ;
+        string DateMohasebe = ""; ;
         if (dt1.Rows.Count > 0)
         {
              mablagh = ClsFunction.Val(dt1.Rows[0][0].ToString()).ToString();
-              googhi = dt1.Rows[0][1].ToString();
+              DateMohasebe = dt1.Rows[0][1].ToString();
         }
 
         double drs = 0;
         DataTable vb1 = new DataTable();
-        // googhi, the bill's calculation date, must fall inside [date_as, date_ta] of an
+        // DateMohasebe, the bill's calculation date, must fall inside [date_as, date_ta] of an
         // arzesh_seting row for the current village code. The code is matched as five trimmed
         // parts joined with '/'.
-        vb1 = QueryTable(@" SELECT malyat,avarez  from arzesh_seting  where  date_as <=@p0 and   date_ta >=@p1  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  =@p2 ", googhi, googhi, ClsFunction.code_dy);
+        vb1 = QueryTable(@" SELECT malyat,avarez  from arzesh_seting  where  date_as <=@p0 and   date_ta >=@p1  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  =@p2 ", DateMohasebe, DateMohasebe, ClsFunction.code_dy);
         if (vb1.Rows.Count>0)
         drs = ClsFunction.Val(vb1.Rows[0][0].ToString()) + ClsFunction.Val(vb1.Rows[0][1].ToString());
 
