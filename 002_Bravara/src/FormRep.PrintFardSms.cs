@@ -113,11 +113,11 @@ namespace Bravara
         // Only a branch with En = 1 is used. When several match, the first row returned supplies
         // the account number and bank name.
         sh1 = QueryTable(" SELECT        bank.name_b, shobe.fax FROM            bank INNER JOIN    shobe ON bank.code_b = shobe.code_b AND bank.code_a = shobe.code_a AND bank.code_sh = shobe.code_sha AND bank.code_ba = shobe.code_b1 AND     bank.code_da = shobe.code_da AND bank.code_dy = shobe.code_dy WHERE    ltrim(rtrim( shobe.code_a))+ '/'+ ltrim(rtrim( shobe.code_sha))+ '/'+ ltrim(rtrim( shobe.code_b1))+ '/'+ ltrim(rtrim( shobe.code_da))+ '/'+ ltrim(rtrim( shobe.code_dy))=@p0  and    (shobe.En = 1) ", ClsFunction.code_dy);
-        string vgf = "";
-        // If no branch matches, vgf stays empty and the bill prints no deposit line.
+        string sharhVariz = "";
+        // If no branch matches, sharhVariz stays empty and the bill prints no deposit line.
         if (sh1.Rows.Count > 0)
-       vgf = "واریز به شماره حساب " + sh1.Rows[0][1].ToString().Trim() + " بانک " + sh1.Rows[0][0].ToString().Trim() + " بنام دهیاری " + ClsFunction.Name_dy + "";
-        rptAvarez.SetParameterValue("shhesab", vgf);
+       sharhVariz = "واریز به شماره حساب " + sh1.Rows[0][1].ToString().Trim() + " بانک " + sh1.Rows[0][0].ToString().Trim() + " بنام دهیاری " + ClsFunction.Name_dy + "";
+        rptAvarez.SetParameterValue("shhesab", sharhVariz);
 
 
 
