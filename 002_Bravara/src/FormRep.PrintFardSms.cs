@@ -97,13 +97,13 @@ namespace Bravara
         }
 
         double drs = 0;
-        DataTable vb1 = new DataTable();
+        DataTable dtDarsad = new DataTable();
         // DateMohasebe, the bill's calculation date, must fall inside [date_as, date_ta] of an
         // arzesh_seting row for the current village code. The code is matched as five trimmed
         // parts joined with '/'.
-        vb1 = QueryTable(@" SELECT malyat,avarez  from arzesh_seting  where  date_as <=@p0 and   date_ta >=@p1  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  =@p2 ", DateMohasebe, DateMohasebe, ClsFunction.code_dy);
-        if (vb1.Rows.Count>0)
-        drs = ClsFunction.Val(vb1.Rows[0][0].ToString()) + ClsFunction.Val(vb1.Rows[0][1].ToString());
+        dtDarsad = QueryTable(@" SELECT malyat,avarez  from arzesh_seting  where  date_as <=@p0 and   date_ta >=@p1  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  =@p2 ", DateMohasebe, DateMohasebe, ClsFunction.code_dy);
+        if (dtDarsad.Rows.Count>0)
+        drs = ClsFunction.Val(dtDarsad.Rows[0][0].ToString()) + ClsFunction.Val(dtDarsad.Rows[0][1].ToString());
 
         rptAvarez.SetParameterValue("darsadarzesh", drs);
 
