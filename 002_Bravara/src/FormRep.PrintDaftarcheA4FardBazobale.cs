@@ -372,8 +372,8 @@ namespace Bravara
             // The barcode text is the bill identifier followed by the payment code, encoded as
             // CODE128 with the text shown below the bars.
             BarcodeLib.Barcode b = new BarcodeLib.Barcode();
-            int intHeight = System.Convert.ToInt32(300);
-            int intWidth = System.Convert.ToInt32(150);
+            int intHeight = 300;
+            int intWidth = 150;
 
             b.Alignment = BarcodeLib.AlignmentPositions.CENTER;
             BarcodeLib.TYPE type = BarcodeLib.TYPE.UNSPECIFIED;

@@ -211,8 +211,8 @@ namespace Bravara
         // The barcode text is baze followed by baze1. It is drawn as CODE128, 300 by 150 pixels,
         // in the form's colours.
         BarcodeLib.Barcode barcod = new BarcodeLib.Barcode();
-        int widthq = System.Convert.ToInt32(300);
-        int Height = System.Convert.ToInt32(150);
+        int widthq = 300;
+        int Height = 150;
         barcod.Alignment = BarcodeLib.AlignmentPositions.CENTER;
         BarcodeLib.TYPE type1 = BarcodeLib.TYPE.UNSPECIFIED;
 

@@ -224,8 +224,8 @@ namespace Bravara
 
             #region barcode
             barcodeStandard b = new barcodeStandard();
-            int iw = Convert.ToInt32(300);
-            int ih = Convert.ToInt32(150);
+            int iw = 300;
+            int ih = 150;
             b.Alignment = AlignmentPositions.CENTER;
             TYPE type = TYPE.UNSPECIFIED;
             type = TYPE.CODE128;
