@@ -56,7 +56,7 @@ namespace Bravara
                 // Charged as a share of a 365-day year with both ends included. A full 366-day
                 // span comes out slightly above one year's amount. The running total is rounded to
                 // 2 places here only.
-                Variable = (Variable + (System.Convert.ToDouble(Mablagh) * (System.Convert.ToDouble(tedadeSal + 1) / System.Convert.ToDouble(365))));
+                Variable = (Variable + (System.Convert.ToDouble(Mablagh) * (System.Convert.ToDouble(tedadeSal + 1) / 365)));
                 Variable = System.Math.Round(Variable,2);
 
 

@@ -384,7 +384,7 @@ namespace Bravara
                             {
                                 string aaqq = TMizanMalekiat.Text;
                                 double vv = Convert.ToDouble(aaqq);
-                                if (Convert.ToDouble(dt.Rows[0]["MizanMalekiat"].ToString()) + Convert.ToDouble(TMizanMalekiat.Text.Trim()) > Convert.ToDouble(6))
+                                if (Convert.ToDouble(dt.Rows[0]["MizanMalekiat"].ToString()) + Convert.ToDouble(TMizanMalekiat.Text.Trim()) > 6)
                                 {
                                     DialogResult result = MsgBox.ShowMessage(0, "میزان مالکیت بیشتر از شش دانگ می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                                     TMizanMalekiat.Focus();
@@ -394,7 +394,7 @@ namespace Bravara
                             }
                         }
 
-                        if (dt.Rows.Count < 1 && Convert.ToDouble(TMizanMalekiat.Text.Trim()) > Convert.ToDouble(6))
+                        if (dt.Rows.Count < 1 && Convert.ToDouble(TMizanMalekiat.Text.Trim()) > 6)
                         {
                             DialogResult result = MsgBox.ShowMessage(0, "میزان مالکیت بیشتر از شش دانگ می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                             TMizanMalekiat.Focus();
@@ -402,7 +402,7 @@ namespace Bravara
                         }
                     }
 
-                    if (Convert.ToDouble(TMizanMalekiat.Text.Trim()) > Convert.ToDouble(6))
+                    if (Convert.ToDouble(TMizanMalekiat.Text.Trim()) > 6)
                     {
                         DialogResult result = MsgBox.ShowMessage(0, "میزان مالکیت بیشتر از شش دانگ می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                         TMizanMalekiat.Focus();
