@@ -51,7 +51,7 @@ namespace Bravara
 
             // Typing "0" clears the box. Setting Text fires this handler again with an empty
             // string, which then goes down the "not found" path and resets the form.
-            if (TId20.Text.Trim() == Convert.ToString(0))
+            if (TId20.Text.Trim() == "0")
             {
                 TId20.Text = "";
             }
@@ -360,7 +360,7 @@ namespace Bravara
                 }
             }
 
-            if (TId20.Text.Trim() == Convert.ToString(0))
+            if (TId20.Text.Trim() == "0")
             {
                 TId20.Text = "";
             }

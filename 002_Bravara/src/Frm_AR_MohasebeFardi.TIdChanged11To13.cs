@@ -14,7 +14,7 @@ namespace Bravara
 
         private void TId12_TextChanged(object sender, EventArgs e)
         {
-            if (TId12.Text.Trim() == Convert.ToString(0))
+            if (TId12.Text.Trim() == "0")
             {
                 TId12.Text = "";
                 return;
@@ -140,7 +140,7 @@ namespace Bravara
 
         private void TId11_TextChanged(object sender, EventArgs e)
         {
-            if (TId11.Text.Trim() == Convert.ToString(0))
+            if (TId11.Text.Trim() == "0")
             {
                 TId11.Text = "";
                 return;
@@ -274,7 +274,7 @@ namespace Bravara
 
         private void TId13_TextChanged(object sender, EventArgs e)
         {
-            if (TId13.Text.Trim() == Convert.ToString(0))
+            if (TId13.Text.Trim() == "0")
             {
                 TId13.Text = "";
                 return;

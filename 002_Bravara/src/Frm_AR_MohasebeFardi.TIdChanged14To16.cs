@@ -33,7 +33,7 @@ namespace Bravara
             // A typed "0" is wiped out. Setting Text raises this handler again with an empty
             // string, which skips this branch and runs the lookup with Id=''. Unless a row has an
             // empty Id, that resets the form for a new entry.
-            if (TId14.Text.Trim() == Convert.ToString(0))
+            if (TId14.Text.Trim() == "0")
             {
                 TId14.Text = "";
             }
@@ -211,7 +211,7 @@ namespace Bravara
         {
             // Clearing the "0" re-raises this handler with an empty value, which then takes the
             // new-entry path unless a row has an empty Id.
-            if (TId15.Text.Trim() == Convert.ToString(0))
+            if (TId15.Text.Trim() == "0")
             {
                 TId15.Text = "";
             }
@@ -354,7 +354,7 @@ namespace Bravara
         {
             // Wiping the "0" re-raises this handler with an empty value, which then goes down the
             // new-entry path unless a row has an empty Id.
-            if (TId16.Text.Trim() == Convert.ToString(0))
+            if (TId16.Text.Trim() == "0")
             {
                 TId16.Text = "";
             }

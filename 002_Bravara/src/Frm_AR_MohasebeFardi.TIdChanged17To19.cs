@@ -8,7 +8,7 @@ namespace Bravara {
             // Setting Text to empty raises this handler again with an empty id. That call takes
             // the lookup path below, finds no saved case for Id='' and resets the tab to a new
             // case.
-            if (TId17.Text.Trim() == Convert.ToString(0)) {
+            if (TId17.Text.Trim() == "0") {
                 TId17.Text = "";
             }
             else {
@@ -179,7 +179,7 @@ namespace Bravara {
             }
         }
         private void TId18_TextChanged(object sender, EventArgs e) {
-            if (TId18.Text.Trim() == Convert.ToString(0)) {
+            if (TId18.Text.Trim() == "0") {
                 TId18.Text = "";
             }
             else {
@@ -319,7 +319,7 @@ namespace Bravara {
             }
         }
         private void TId19_TextChanged(object sender, EventArgs e) {
-            if (TId19.Text.Trim() == Convert.ToString(0)) {
+            if (TId19.Text.Trim() == "0") {
                 TId19.Text = "";
             }
             else {

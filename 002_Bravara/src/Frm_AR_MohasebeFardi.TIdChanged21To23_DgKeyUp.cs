@@ -26,7 +26,7 @@ namespace Bravara
         {
             // A lone "0" is cleared, not looked up. Clearing it raises TextChanged again with
             // empty text, and that empty text goes through the lookup below.
-            if (TId21.Text.Trim() == Convert.ToString(0))
+            if (TId21.Text.Trim() == "0")
             {
                 TId21.Text = "";
             }
@@ -200,7 +200,7 @@ namespace Bravara
         /// </summary>
         private void TId22_TextChanged(object sender, EventArgs e)
         {
-            if (TId22.Text.Trim() == Convert.ToString(0))
+            if (TId22.Text.Trim() == "0")
             {
                 TId22.Text = "";
             }
@@ -334,7 +334,7 @@ namespace Bravara
         /// </summary>
         private void TId23_TextChanged(object sender, EventArgs e)
         {
-            if (TId23.Text.Trim() == Convert.ToString(0))
+            if (TId23.Text.Trim() == "0")
             {
                 TId23.Text = "";
             }

@@ -11,7 +11,7 @@ namespace Bravara
         {
             // A zero id is not a valid record. Clearing the box raises TextChanged again with an
             // empty id, and that second pass runs the lookup below with Id='', not this branch.
-            if (TId5.Text.Trim() == Convert.ToString(0))
+            if (TId5.Text.Trim() == "0")
             {
                 TId5.Text = "";
             }
@@ -160,7 +160,7 @@ namespace Bravara
 
         private void TId6_TextChanged(object sender, EventArgs e)
         {
-            if (TId6.Text.Trim() == Convert.ToString(0))
+            if (TId6.Text.Trim() == "0")
             {
                 TId6.Text = "";
             }
@@ -304,7 +304,7 @@ namespace Bravara
         private void TId7_TextChanged(object sender, EventArgs e)
         {
 
-            if (TId7.Text.Trim() == Convert.ToString(0))
+            if (TId7.Text.Trim() == "0")
             {
                 TId7.Text = "";
             }

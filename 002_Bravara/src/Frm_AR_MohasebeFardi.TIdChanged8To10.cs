@@ -19,7 +19,7 @@ namespace Bravara
             // Entering "0" clears the box, and that raises TextChanged again with empty text.
             // Empty text does not match "0", so it takes the lookup branch below, and a record
             // number that finds no row resets the form for a new entry.
-            if (TId8.Text.Trim() == Convert.ToString( 0))
+            if (TId8.Text.Trim() == "0")
                 TId8.Text = "";
             else
             {
@@ -172,7 +172,7 @@ namespace Bravara
         /// </summary>
         private void TId9_TextChanged(object sender, EventArgs e)
         {
-            if (TId9.Text.Trim() == Convert.ToString(0))
+            if (TId9.Text.Trim() == "0")
                 TId9.Text = "";           
             else
             {
@@ -308,7 +308,7 @@ namespace Bravara
         /// </summary>
         private void TId10_TextChanged(object sender, EventArgs e)
         {
-            if (TId10.Text.Trim() == Convert.ToString(0))
+            if (TId10.Text.Trim() == "0")
                 TId10.Text = "";
             else
             {

@@ -22,7 +22,7 @@ namespace Bravara
 		{
 			// An id of "0" is cleared instead of looked up, so zero never loads a record. Clearing
 			// re-raises this handler with an empty id, which takes the new-entry branch.
-			if (this.TId.Text.Trim() == Convert.ToString(0))
+			if (this.TId.Text.Trim() == "0")
 			{
 				this.TId.Text = "";
 				return;

@@ -407,7 +407,7 @@ namespace Bravara
 
         private void TId_TextChanged(object sender, EventArgs e)
         {
-            if (TId.Text.Trim() == Convert.ToString(0))
+            if (TId.Text.Trim() == "0")
             {
                 TId.Text = "";
             }

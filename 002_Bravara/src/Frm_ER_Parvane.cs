@@ -1145,7 +1145,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
         }
         private void TId_TextChanged(object sender, System.EventArgs e)
         {
-            if (TId.Text.Trim() == Convert.ToString(0))
+            if (TId.Text.Trim() == "0")
             {
                 TId.Text = "";
                 return;
