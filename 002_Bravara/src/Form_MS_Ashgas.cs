@@ -205,14 +205,14 @@ namespace Bravara
                         {
 
 
-                            ClsFunction.FunQry(false, " insert into H_Table_JalaseAshkhas( Id, Name, Famili, CodeMeli, Telphon, Address,Gfaal)values('" + ClsFunction.MaxIdBedomDeh("H_Table_JalaseAshkhas", Id.Text.Trim(), "") + "',N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "','" + CodeMeli.Text.Trim().ToString().Replace("'", "''") + "','" + Telphon.Text.Trim().ToString().Replace("'", "''") + "',N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "',N'" + checkBox1.Checked + "')  ");   
+                            ClsFunction.FunQry(false, " insert into H_Table_JalaseAshkhas( Id, Name, Famili, CodeMeli, Telphon, Address,Gfaal)values('" + ClsFunction.MaxIdBedomDeh("H_Table_JalaseAshkhas", Id.Text.Trim(), "") + "',N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "','" + CodeMeli.Text.Trim().Replace("'", "''") + "','" + Telphon.Text.Trim().Replace("'", "''") + "',N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "',N'" + checkBox1.Checked + "')  ");   
                             dgcount = 1;
                             Reset();
                         }
                         else if (Id.Enabled == false)
                         {
 
-                            ClsFunction.FunQry(false, "update H_Table_JalaseAshkhas set Gfaal='" + checkBox1.Checked + "',Name = N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "', Famili= N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "', CodeMeli= '" + CodeMeli.Text.Trim().ToString().Replace("'", "''") + "', Telphon= '" + Telphon.Text.Trim().ToString().Replace("'", "''") + "', Address = N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "' where Id = '" + Id.Text.Trim().Replace("'", "''") + "'   ");                                                       
+                            ClsFunction.FunQry(false, "update H_Table_JalaseAshkhas set Gfaal='" + checkBox1.Checked + "',Name = N'" + ClsFunction.toPersianSQL(Name.Text.Trim()) + "', Famili= N'" + ClsFunction.toPersianSQL(Famili.Text.Trim()) + "', CodeMeli= '" + CodeMeli.Text.Trim().Replace("'", "''") + "', Telphon= '" + Telphon.Text.Trim().Replace("'", "''") + "', Address = N'" + ClsFunction.toPersianSQL(Address.Text.Trim()) + "' where Id = '" + Id.Text.Trim().Replace("'", "''") + "'   ");                                                       
                             dgcount = 1;
                             Reset();
                         }

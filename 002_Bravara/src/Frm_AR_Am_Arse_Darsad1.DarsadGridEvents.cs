@@ -374,7 +374,7 @@ namespace Bravara
 
         private void TDarsadTa_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(TDarsadTa.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(TDarsadTa.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             { e.Handled = true; }
 
             if (!char.IsControl(e.KeyChar)

@@ -193,7 +193,7 @@ namespace Bravara
                 {
                     if (TDarsad.Text != string.Empty)
                     {
-                        TDarsad.Text = double.Parse(TDarsad.Text.ToString().Replace("/00", "")).ToString("N0");
+                        TDarsad.Text = double.Parse(TDarsad.Text.Replace("/00", "")).ToString("N0");
                         TDarsad.Select(TDarsad.TextLength, 0);
                     }
                 }

@@ -216,7 +216,7 @@ namespace Bravara
         }
         private void TDarsad_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(TDarsad.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(TDarsad.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -231,7 +231,7 @@ namespace Bravara
         }
         private void DarsadQ_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(DarsadQ.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(DarsadQ.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -521,7 +521,7 @@ namespace Bravara
 
         private void ZTH_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(ZTH.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(ZTH.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -550,7 +550,7 @@ namespace Bravara
         }
         private void ZTA_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(ZTA.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(ZTA.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -579,7 +579,7 @@ namespace Bravara
         }
         private void ZTD_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(ZTD.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(ZTD.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -608,7 +608,7 @@ namespace Bravara
         }
         private void ZPB_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(ZPB.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(ZPB.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -637,7 +637,7 @@ namespace Bravara
         }
         private void ZPS_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(ZPS.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(ZPS.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }

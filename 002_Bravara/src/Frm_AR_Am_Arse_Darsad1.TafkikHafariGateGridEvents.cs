@@ -228,7 +228,7 @@ namespace Bravara
             // Once the text holds a dot followed by two digits, only backspace (char 8) gets
             // through. The regex looks at the whole text, not the caret position, so this also
             // blocks digits typed before the dot.
-            if (System.Text.RegularExpressions.Regex.IsMatch(TDarsadTafkikarse.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (System.Text.RegularExpressions.Regex.IsMatch(TDarsadTafkikarse.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -544,7 +544,7 @@ namespace Bravara
             // ZaribQ is held to two decimals, one dot and digits only. Select-all followed by a
             // digit replaces the text. The value may not exceed 100, so "10" followed by "1" is
             // refused.
-            if (System.Text.RegularExpressions.Regex.IsMatch(ZaribQ.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (System.Text.RegularExpressions.Regex.IsMatch(ZaribQ.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -576,7 +576,7 @@ namespace Bravara
         /// </summary>
         private void ArzeAzQ_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (System.Text.RegularExpressions.Regex.IsMatch(ArzeAzQ.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (System.Text.RegularExpressions.Regex.IsMatch(ArzeAzQ.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -603,7 +603,7 @@ namespace Bravara
         /// </summary>
         private void ArzeTaQ_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (System.Text.RegularExpressions.Regex.IsMatch(ArzeTaQ.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (System.Text.RegularExpressions.Regex.IsMatch(ArzeTaQ.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }

@@ -361,7 +361,7 @@ namespace Bravara
 
         private void ZPSH_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(this.ZPSH.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
+            if (Regex.IsMatch(this.ZPSH.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
             {
                 e.Handled = true;
             }
@@ -387,7 +387,7 @@ namespace Bravara
 
         private void ZPBH_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(this.ZPBH.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
+            if (Regex.IsMatch(this.ZPBH.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
             {
                 e.Handled = true;
             }

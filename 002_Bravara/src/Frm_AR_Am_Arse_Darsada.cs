@@ -885,7 +885,7 @@ namespace Bravara
         {
             // Once the text holds a dot followed by two digits, every key except backspace is
             // refused, wherever the caret is. This caps the value at two decimals.
-            if (Regex.IsMatch(TDarsad.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (Regex.IsMatch(TDarsad.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }

@@ -388,7 +388,7 @@ namespace Bravara
                         // The expiry date must fall strictly after the effective date. Both Shamsi
                         // dates are converted to Gregorian before comparing; j <= 0 means same day
                         // or earlier. An empty expiry date skips the check.
-                        j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text.ToString())), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEjra.Text.ToString())));
+                        j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEjra.Text)));
                         if (j < 0 || j == 0)
                         {
                             MsgBox.ShowMessage(0, "تاریخ اعتبار باید بزرگتر از تاریخ اجرا باشد", "خطا");
@@ -444,7 +444,7 @@ namespace Bravara
                         if (TDateEtebar.Text.Trim() != "")
                         {
                             int j = 0;
-                            j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text.ToString())), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEjra.Text.ToString())));
+                            j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEjra.Text)));
                             if (j < 0 || j == 0)
                             {
                                 MsgBox.ShowMessage(0, "تاریخ اعتبار باید بزرگتر از تاریخ اجرا باشد", "خطا");
@@ -462,7 +462,7 @@ namespace Bravara
                             if (dtmoh.Rows.Count > 0)
                             {
                                 int j = 0;
-                                j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text.ToString())), Convert.ToDateTime(dtmoh.Rows[dtmoh.Rows.Count -1]["DateMohasebe"]));
+                                j = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(dtmoh.Rows[dtmoh.Rows.Count -1]["DateMohasebe"]));
                                 if (j < 0 || j == 0)
                                 {
                                     MsgBox.ShowMessage(0, "تاریخ اعتبار باید ازآخرین تاریخ محاسبه برای این کد بزرگتر باشد", "خطا");

@@ -423,7 +423,7 @@ namespace Bravara
 
         private void TL_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(TL.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8/*شرط بک اسپیس*/)
+            if (Regex.IsMatch(TL.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8/*شرط بک اسپیس*/)
             {
                 e.Handled = true;
             }

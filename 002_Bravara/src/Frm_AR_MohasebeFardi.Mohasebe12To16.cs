@@ -107,7 +107,7 @@ namespace Bravara
         {
             // The pattern matches a point followed by two digits. After that, every key except
             // backspace (code 8) is refused.
-            if (System.Text.RegularExpressions.Regex.IsMatch(TDarsadAzaf.Text.ToString(), @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
+            if (System.Text.RegularExpressions.Regex.IsMatch(TDarsadAzaf.Text, @"\.\d\d") && Convert.ToChar(e.KeyChar) != 8)
             {
                 e.Handled = true;
             }
@@ -244,7 +244,7 @@ namespace Bravara
                 bool bbhuul = false;
                 _Tbl = ClsFunction.FunQry(bbhuul, "select TmabSa  from " +
                                                   "Table_ER_ZarayebListMashin " +
-                                                  "where code_dy='" + ClsFunction.code_dy + "' and  IdM='" + TNoeM.Text.ToString().Trim().Replace("'", "''") + "'" +
+                                                  "where code_dy='" + ClsFunction.code_dy + "' and  IdM='" + TNoeM.Text.Trim().Replace("'", "''") + "'" +
                                                   "  and  TDateAsM<='" + TDate15.Text.Trim().Replace("'", "''") + "'  and (  TDateTaM>='" + TDate15.Text.Trim().Replace("'", "''") + "' or TDateTaM='') " +
                                                   "ORDER BY Id DESC  ");
 

@@ -806,7 +806,7 @@ namespace Bravara
         /// </summary>
         private void TMasahatArse_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (Regex.IsMatch(TMasahatArse.Text.ToString(), "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
+            if (Regex.IsMatch(TMasahatArse.Text, "\\.\\d\\d") && Convert.ToChar(e.KeyChar) != '\b')
                 e.Handled = true;
             if (!char.IsControl(e.KeyChar) && !char.IsDigit(e.KeyChar) && (e.KeyChar != '.' && Convert.ToChar(e.KeyChar) != '\b'))
                 e.Handled = true;

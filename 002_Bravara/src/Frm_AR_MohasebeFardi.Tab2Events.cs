@@ -177,7 +177,7 @@ namespace Bravara
                     string condition = "";
                     string date = TDate2.Text.Replace("'", "''");
                     condition =
-                    "  and  TDateAsA<='" + date + "'  and  TDateTaA>='" + date + "' and TMasahatTaA>='" + ClsFunction.Val(TMasahatK.Text.ToString()) + "'   ";
+                    "  and  TDateAsA<='" + date + "'  and  TDateTaA>='" + date + "' and TMasahatTaA>='" + ClsFunction.Val(TMasahatK.Text) + "'   ";
                     if (Co1_2.SelectedIndex < 2) condition += " and CoKA='0' "; else condition += "  and CoKA='1'  ";
                     table = ClsFunction.FunQry(false, "select TMabAt  from    Table_ER_ZarayebListAtash  where    code_dy='" + ClsFunction.code_dy + "' and IdZ='3'   " + condition + "  ORDER BY TMasahatTaA   ");
                     if (table.Rows.Count > 0)

@@ -756,8 +756,8 @@ namespace Bravara
                 double num2 = 0.0, num3 = 0.0, Zonra = 0.0, Tarikh1 = 0.0, Tarikh2 = 0.0, s = 0.0 ;
                 // The seasonal start comes from the TAzDate and TTaDate text boxes, not from
                 // DateShoro. The seasonal end is taken from DatePayan below.
-                r1 = TAzDate.Text.ToString();
-                r2 = TTaDate.Text.ToString();
+                r1 = TAzDate.Text;
+                r2 = TTaDate.Text;
                 Tarikh1 = ClsFunction.Val(r1.Substring(0, 4));
                 Tarikh2 = ClsFunction.Val(r2.Substring(0, 4));
                 // A range that crosses a year boundary is split into three parts. The first runs

@@ -251,7 +251,7 @@ namespace Bravara
             }
             if (dgtype == 2)//ملک شخصی
             {
-                DTlist = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName=N'انواع زمین' and Id= View_Khanevar_Zamin.NoeZamin and code_dy='" + ClsFunction.code_dy + "'))As NoeZaminTag,(select Name from Table_EP_Tarif where (FormName=N'انواع کاربری' and Id= View_Khanevar_Zamin.Karbari and code_dy='" + ClsFunction.code_dy + "'))As KarbariTag from View_Khanevar_Zamin where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_OM.TLastNameMalek.Text.ToString()).Replace("'", "''") + "%' order by Id");
+                DTlist = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName=N'انواع زمین' and Id= View_Khanevar_Zamin.NoeZamin and code_dy='" + ClsFunction.code_dy + "'))As NoeZaminTag,(select Name from Table_EP_Tarif where (FormName=N'انواع کاربری' and Id= View_Khanevar_Zamin.Karbari and code_dy='" + ClsFunction.code_dy + "'))As KarbariTag from View_Khanevar_Zamin where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_OM.TLastNameMalek.Text).Replace("'", "''") + "%' order by Id");
             }
             if (dgtype == 3 || dgtype == 5 || dgtype == 55 || dgtype == 56 || dgtype == 57 || dgtype >= 58)//مالک بنیاد مسکن
             {

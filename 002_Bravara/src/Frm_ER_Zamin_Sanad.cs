@@ -712,7 +712,7 @@ namespace Bravara
 
 
 
-            if (System.Text.RegularExpressions.Regex.IsMatch(TMizanMalekiat.Text.ToString(), @"^\d{2,3}\.?\d{0,1}$")
+            if (System.Text.RegularExpressions.Regex.IsMatch(TMizanMalekiat.Text, @"^\d{2,3}\.?\d{0,1}$")
           && Convert.ToChar(e.KeyChar) != 8)
                 e.Handled = true;
 

@@ -193,7 +193,7 @@ namespace Bravara
                     {
                         // The lookup by key works because TP.Key below is set to this same trimmed
                         // title.
-                        uiTab1.SelectedTab = uiTab1.TabPages[frm.Text.ToString().Trim()];
+                        uiTab1.SelectedTab = uiTab1.TabPages[frm.Text.Trim()];
                         return;
                     }
                 }
