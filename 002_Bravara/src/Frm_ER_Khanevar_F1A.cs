@@ -40,13 +40,13 @@ namespace Bravara
 
         public void Dgshow()
         {
-            DataTable q = new DataTable();
+            DataTable dtAfrad = new DataTable();
             // Dgtype is a public field the caller sets before the form is shown, because Dgshow
             // runs from Shown. Every value from 92 up, including 112 to 116, gets the unfiltered
             // list. Values that match no branch keep the empty table created above.
             if (Dgtype == 1 || Dgtype == 4 || Dgtype == 91 || Dgtype >= 92)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "'");
             }
             if (Dgtype == 2)
             {
@@ -54,47 +54,47 @@ namespace Bravara
                 // converted with toPersianSQL first and escaped last, so the escaped string is
                 // what goes into the literal. An empty box gives LIKE N'%%', which matches every
                 // non-null LastName in this code_dy.
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Zamin.TLastName.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Zamin.TLastName.Text.Trim())) + "%'");
             }
             if (Dgtype == 3)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Zamin_Sanad.TLastName.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Zamin_Sanad.TLastName.Text.Trim())) + "%'");
             }
             if (Dgtype == 5)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_OM.TLastNameMasul.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_OM.TLastNameMasul.Text.Trim())) + "%'");
             }
             if (Dgtype == 6)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
             }
             if (Dgtype == 7)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
             }
             if (Dgtype == 8)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_Kh.TLastNameMasul.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Amaken_Kh.TLastNameMasul.Text.Trim())) + "%'");
             }
             if (Dgtype == 9)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
             }
             if (Dgtype == 10)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Adavat.TLastName.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Adavat.TLastName.Text.Trim())) + "%'");
             }
             if (Dgtype == 11)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
             }
             if (Dgtype == 12)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Parvane.TLastName.Text.Trim())) + "%'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SForm_ER_Parvane.TLastName.Text.Trim())) + "%'");
             }
             if (Dgtype == 13)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "'");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "'");
             }
             if (Dgtype == 14)
             {
@@ -103,13 +103,13 @@ namespace Bravara
                     // Takes the last name from the calling grid's row at AbsolutePosition - 1,
                     // cell 1. Any failure here, such as no current row or a null cell, is
                     // swallowed and leaves the empty table.
-                    q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Avaledore.Dg.GetRow(Classfrm.SFrm_AR_Avaledore.Dg.CurrentRow.AbsolutePosition - 1).Cells[1].Value.ToString())) + "%'");
+                    dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' and LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Avaledore.Dg.GetRow(Classfrm.SFrm_AR_Avaledore.Dg.CurrentRow.AbsolutePosition - 1).Cells[1].Value.ToString())) + "%'");
                 }
                 catch { }
             }
             if (Dgtype == 15)
             {
-                q = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
+                dtAfrad = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy='" + ClsFunction.code_dy + "' ");
             }
             if (Dgtype == 16)
             {
@@ -120,7 +120,7 @@ namespace Bravara
                 // the household code, the same mapping that select() writes for Dgtype 13 and 14.
                 // Each scalar subquery must match at most one person, or the whole query fails.
                 // The aliases give the result the same column names as Table_ER_Khanevar_Afrad.
-                q = ClsFunction.FunQry(false, "select Name as Id,LastName as CodeKhanevar,(select DateTavallod from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName  and code_dy='" + ClsFunction.code_dy + "') as DateTavallod,(select ShShenasname from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName  and code_dy='" + ClsFunction.code_dy + "') as ShShenasname,(select NamePedar from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as NamePedar,(select CodeMelli from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as CodeMelli ,(select Name from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as Name,(select LastName from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as LastName from Table_AR_Avaledore where code_dy='" + ClsFunction.code_dy + "' and LastName in (select CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Daftar.TLastName.Text)) + "%' and code_dy='" + ClsFunction.code_dy + "')  union select IdAfrad as Id,IdKanevar as CodeKhanevar ,(select DateTavallod from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar  and code_dy='" + ClsFunction.code_dy + "') as DateTavallod,(select ShShenasname from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as ShShenasname,(select NamePedar from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as NamePedar ,(select CodeMelli from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as CodeMelli,(select Name from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as Name,(select LastName from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as LastName from Table_AR_Mohasebe_ZirList where code_dy='" + ClsFunction.code_dy + "'  and IdKanevar in (select CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Daftar.TLastName.Text)) + "%' and code_dy='" + ClsFunction.code_dy + "')");
+                dtAfrad = ClsFunction.FunQry(false, "select Name as Id,LastName as CodeKhanevar,(select DateTavallod from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName  and code_dy='" + ClsFunction.code_dy + "') as DateTavallod,(select ShShenasname from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName  and code_dy='" + ClsFunction.code_dy + "') as ShShenasname,(select NamePedar from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as NamePedar,(select CodeMelli from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as CodeMelli ,(select Name from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as Name,(select LastName from Table_ER_Khanevar_Afrad where Id=Table_AR_Avaledore.Name and CodeKhanevar=Table_AR_Avaledore.LastName and code_dy='" + ClsFunction.code_dy + "') as LastName from Table_AR_Avaledore where code_dy='" + ClsFunction.code_dy + "' and LastName in (select CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Daftar.TLastName.Text)) + "%' and code_dy='" + ClsFunction.code_dy + "')  union select IdAfrad as Id,IdKanevar as CodeKhanevar ,(select DateTavallod from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar  and code_dy='" + ClsFunction.code_dy + "') as DateTavallod,(select ShShenasname from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as ShShenasname,(select NamePedar from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as NamePedar ,(select CodeMelli from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as CodeMelli,(select Name from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as Name,(select LastName from Table_ER_Khanevar_Afrad where Id=Table_AR_Mohasebe_ZirList.IdAfrad and CodeKhanevar=Table_AR_Mohasebe_ZirList.IdKanevar and code_dy='" + ClsFunction.code_dy + "') as LastName from Table_AR_Mohasebe_ZirList where code_dy='" + ClsFunction.code_dy + "'  and IdKanevar in (select CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + SqlText(ClsFunction.toPersianSQL(Classfrm.SFrm_AR_Daftar.TLastName.Text)) + "%' and code_dy='" + ClsFunction.code_dy + "')");
             }
             try
             {
@@ -131,7 +131,7 @@ namespace Bravara
             catch
             {
             }
-            Dg.DataSource = q;
+            Dg.DataSource = dtAfrad;
             // Row -2 is the position Dg_KeyDown checks for: Enter there moves to the first data
             // row instead of selecting.
             Dg.Row = -2;
