@@ -102,24 +102,24 @@ namespace Bravara
                 if (TTolh.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
+                int dotIndex;
+                string decimals;
                 // Finds the fraction part after the point. The empty catch keeps a failed
-                // substring from stopping the keystroke, and g then stays empty.
-                a = TTolh.Text.Trim().IndexOf(".");
+                // substring from stopping the keystroke, and decimals then stays empty.
+                dotIndex = TTolh.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TTolh.Text.Trim().Substring(a + 1, (TTolh.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TTolh.Text.Trim().Substring(dotIndex + 1, (TTolh.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
                 // Once two digits follow the point, every key except backspace is refused; "12.34"
                 // cannot take another character.
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -152,21 +152,21 @@ namespace Bravara
                 if (TArzh.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TArzh.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TArzh.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TArzh.Text.Trim().Substring(a + 1, (TArzh.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TArzh.Text.Trim().Substring(dotIndex + 1, (TArzh.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
                 // Two decimal digits already present block every key except backspace.
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -198,20 +198,20 @@ namespace Bravara
                 if (TZekhamath.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TZekhamath.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TZekhamath.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TZekhamath.Text.Trim().Substring(a + 1, (TZekhamath.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TZekhamath.Text.Trim().Substring(dotIndex + 1, (TZekhamath.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -251,20 +251,20 @@ namespace Bravara
                 if (TMMokab.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMMokab.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMMokab.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMMokab.Text.Trim().Substring(a + 1, (TMMokab.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMMokab.Text.Trim().Substring(dotIndex + 1, (TMMokab.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -301,20 +301,20 @@ namespace Bravara
                 if (TMTon.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMTon.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMTon.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMTon.Text.Trim().Substring(a + 1, (TMTon.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMTon.Text.Trim().Substring(dotIndex + 1, (TMTon.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -352,20 +352,20 @@ namespace Bravara
                 if (TMabTon.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMabTon.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMabTon.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMabTon.Text.Trim().Substring(a + 1, (TMabTon.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMabTon.Text.Trim().Substring(dotIndex + 1, (TMabTon.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -401,20 +401,20 @@ namespace Bravara
                 if (TMArse.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMArse.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMArse.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMArse.Text.Trim().Substring(a + 1, (TMArse.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMArse.Text.Trim().Substring(dotIndex + 1, (TMArse.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -450,20 +450,20 @@ namespace Bravara
                 if (TMasAyan.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMasAyan.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMasAyan.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMasAyan.Text.Trim().Substring(a + 1, (TMasAyan.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMasAyan.Text.Trim().Substring(dotIndex + 1, (TMasAyan.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -499,20 +499,20 @@ namespace Bravara
                 if (TMST.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMST.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMST.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMST.Text.Trim().Substring(a + 1, (TMST.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMST.Text.Trim().Substring(dotIndex + 1, (TMST.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -548,20 +548,20 @@ namespace Bravara
                 if (TMSF.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMSF.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMSF.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMSF.Text.Trim().Substring(a + 1, (TMSF.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMSF.Text.Trim().Substring(dotIndex + 1, (TMSF.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -597,20 +597,20 @@ namespace Bravara
                 if (TMsV.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMsV.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMsV.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMsV.Text.Trim().Substring(a + 1, (TMsV.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMsV.Text.Trim().Substring(dotIndex + 1, (TMsV.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -646,20 +646,20 @@ namespace Bravara
                 if (TArzG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TArzG.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TArzG.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TArzG.Text.Trim().Substring(a + 1, (TArzG.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TArzG.Text.Trim().Substring(dotIndex + 1, (TArzG.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }               
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -695,20 +695,20 @@ namespace Bravara
                 if (TTolG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TTolG.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TTolG.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TTolG.Text.Trim().Substring(a + 1, (TTolG.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TTolG.Text.Trim().Substring(dotIndex + 1, (TTolG.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -744,20 +744,20 @@ namespace Bravara
                 if (TMsG.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMsG.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMsG.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMsG.Text.Trim().Substring(a + 1, (TMsG.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMsG.Text.Trim().Substring(dotIndex + 1, (TMsG.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -793,20 +793,20 @@ namespace Bravara
                 if (TArzD.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TArzD.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TArzD.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TArzD.Text.Trim().Substring(a + 1, (TArzD.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TArzD.Text.Trim().Substring(dotIndex + 1, (TArzD.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -842,20 +842,20 @@ namespace Bravara
                 if (TZirBana.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TZirBana.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TZirBana.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TZirBana.Text.Trim().Substring(a + 1, (TZirBana.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TZirBana.Text.Trim().Substring(dotIndex + 1, (TZirBana.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
@@ -892,22 +892,22 @@ namespace Bravara
                 if (TMasahatK3.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
 
-                int a;
-                string g;
-                a = TMasahatK3.Text.Trim().IndexOf(".");
+                int dotIndex;
+                string decimals;
+                dotIndex = TMasahatK3.Text.Trim().IndexOf(".");
 
-                g = "";
+                decimals = "";
                 try
                 {
-                    if (a > -1)
-                        g = TMasahatK3.Text.Trim().Substring(a + 1, (TMasahatK3.Text.Trim().Length) - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TMasahatK3.Text.Trim().Substring(dotIndex + 1, (TMasahatK3.Text.Trim().Length) - dotIndex - 1);
                 }
                 catch
                 {
                 }
                 // The fraction part is read from the text before this key is added, so typing the
                 // third decimal digit is what gets refused.
-                if (e.KeyChar.ToString() != "\b" && g.Length > 1)
+                if (e.KeyChar.ToString() != "\b" && decimals.Length > 1)
                 {
                     e.Handled = true;
                 }
