@@ -15,8 +15,8 @@ namespace Bravara
     {
         private void TArzeMabar_KeyPress(object sender, KeyPressEventArgs e)
         {
-            int a;
-            string g;
+            int dotIndex;
+            string decimals;
             // Frontage entry is limited to 10 characters, a value no higher than 1,000,000, one
             // decimal point and two decimal places. Backspace is always let through the length and
             // zero checks.
@@ -45,23 +45,23 @@ namespace Bravara
                 // A second decimal point is refused.
                 if (TArzeMabar.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
-                // g holds the digits after the decimal point. Example: for "12.34", a is 2 and g
+                // decimals holds the digits after the decimal point. Example: for "12.34", dotIndex is 2 and decimals
                 // is "34".
-                a = TArzeMabar.Text.Trim().IndexOf(".");
-                g = "";
-                // The empty catch leaves g as "" if Substring throws, so the two-decimal check
+                dotIndex = TArzeMabar.Text.Trim().IndexOf(".");
+                decimals = "";
+                // The empty catch leaves decimals as "" if Substring throws, so the two-decimal check
                 // below does not apply.
                 try
                 {
-                    if (a > -1)
-                        g = TArzeMabar.Text.Trim().Substring(a + 1, TArzeMabar.Text.Trim().Length - a - 1);
+                    if (dotIndex > -1)
+                        decimals = TArzeMabar.Text.Trim().Substring(dotIndex + 1, TArzeMabar.Text.Trim().Length - dotIndex - 1);
                 }
                 catch
                 {
                 }
                 // Two decimals are already present, so further keys except Backspace are refused.
                 // This checks the existing text, not the caret position.
-                if (e.KeyChar.ToString() != ((char)(Keys.Back)).ToString() & g.Length > 1)
+                if (e.KeyChar.ToString() != ((char)(Keys.Back)).ToString() & decimals.Length > 1)
                     e.Handled = true;
             }
         }
