@@ -77,21 +77,21 @@ namespace Bravara
         public void dgshowDarsadAtash()
         {
             toolStripButton1.Visible = true;
-            System.Data.DataTable b = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";
             if (ChSal.Checked) wher = "  and  TDateAsA>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  TDateAsA<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
-            b = ClsFunction.FunQry(false, "select IdZ, Id, cast( CoKA as nvarchar(10)) as CoKA ,  TDateAsA, TDateTaA, TMasahatTaA, TMabAt, TSharhA  from    Table_ER_ZarayebListAtash where  IdZ='" + CodeList + "' " + wher + " and code_dy='" + ClsFunction.code_dy + "'  order by Id");
+            dt = ClsFunction.FunQry(false, "select IdZ, Id, cast( CoKA as nvarchar(10)) as CoKA ,  TDateAsA, TDateTaA, TMasahatTaA, TMabAt, TSharhA  from    Table_ER_ZarayebListAtash where  IdZ='" + CodeList + "' " + wher + " and code_dy='" + ClsFunction.code_dy + "'  order by Id");
             
             try
             {
                 DgDarsadAtash.DataSource = null;
             
-                if (b.Rows.Count > 0)
+                if (dt.Rows.Count > 0)
                 {
-                    for (int t = 0; t <= b.Rows.Count - 1; t++)
+                    for (int t = 0; t <= dt.Rows.Count - 1; t++)
                     {
-                        if (b.Rows[t][2].ToString().Trim() == "0") { b.Rows[t][2] = "واحد مسکونی"; }
-                        if (b.Rows[t][2].ToString().Trim() == "1") { b.Rows[t][2] = "سایر واحدها"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "0") { dt.Rows[t][2] = "واحد مسکونی"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "1") { dt.Rows[t][2] = "سایر واحدها"; }
                                               
                     }
 
@@ -99,7 +99,7 @@ namespace Bravara
             }
             catch { }
            
-            DgDarsadAtash.DataSource = b;
+            DgDarsadAtash.DataSource = dt;
             DgDarsadAtash.RootTable.AllowEdit = InheritableBoolean.True;
             DgDarsadAtash.RootTable.SortKeys.Clear();
             if (dgcount == 1)
@@ -184,33 +184,33 @@ namespace Bravara
         public void dgshowDarsadParvane()
         {
             toolStripButton1.Visible = true;
-            System.Data.DataTable b = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";
             if (ChSal.Checked) wher = "  and  DateAs>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  DateAs<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
-            b = ClsFunction.FunQry(false, "select IdZ, Id, cast( GrohRosta as nvarchar(10)) as GrohRosta,  cast(Karbari as nvarchar(10)) as Karbari,  cast(Zavabet as nvarchar(10)) as Zavabet, DateAs, DateTa, ZTH, ZTA, ZTD, ZPB, ZPS, ZPBH, ZPSH, Sharh from    Table_ER_ZarayebParvane where  code_dy='" + ClsFunction.code_dy + "'  and  IdZ='" + CodeList + "' " + wher + "  order by Id");
+            dt = ClsFunction.FunQry(false, "select IdZ, Id, cast( GrohRosta as nvarchar(10)) as GrohRosta,  cast(Karbari as nvarchar(10)) as Karbari,  cast(Zavabet as nvarchar(10)) as Zavabet, DateAs, DateTa, ZTH, ZTA, ZTD, ZPB, ZPS, ZPBH, ZPSH, Sharh from    Table_ER_ZarayebParvane where  code_dy='" + ClsFunction.code_dy + "'  and  IdZ='" + CodeList + "' " + wher + "  order by Id");
             try
             {
                 DgDarsadParvane.DataSource = null;
 
-                if (b.Rows.Count > 0)
+                if (dt.Rows.Count > 0)
                 {
-                    for (int t = 0; t <= b.Rows.Count - 1; t++)
+                    for (int t = 0; t <= dt.Rows.Count - 1; t++)
                     {
-                        if (b.Rows[t][2].ToString().Trim() == "0") { b.Rows[t][2] = "الف"; }
-                        if (b.Rows[t][2].ToString().Trim() == "1") { b.Rows[t][2] = "ب"; }
-                        if (b.Rows[t][2].ToString().Trim() == "2") { b.Rows[t][2] = "ج"; }
-                        if (b.Rows[t][2].ToString().Trim() == "3") { b.Rows[t][2] = "د"; }
-                        if (b.Rows[t][2].ToString().Trim() == "4") { b.Rows[t][2] = "ه"; }
-                        if (b.Rows[t][3].ToString().Trim() == "0") { b.Rows[t][3] = "مسکونی ، پارکینگ،انبار،مشاعات و غیره"; }
-                        if (b.Rows[t][3].ToString().Trim() == "1") { b.Rows[t][3] = "مجتمع مسکونی (چند واحدی)"; }
-                        if (b.Rows[t][3].ToString().Trim() == "2") { b.Rows[t][3] = "تجاری، مجتمع تجاری متمرکز"; }
-                        if (b.Rows[t][3].ToString().Trim() == "3") { b.Rows[t][3] = "اداری"; }
-                        if (b.Rows[t][3].ToString().Trim() == "4") { b.Rows[t][3] = "سایر کاربریها شامل: گردشگری، آموزشی، ورزشی، بهداشتی و درمانی، و غیره"; }
-                        if (b.Rows[t][3].ToString().Trim() == "5") { b.Rows[t][3] = "انواع کاربری کشاورزی (دامداری، مرغداری، پرورش ماهی، گلخانه و نظایر آنها)"; }
-                        if (b.Rows[t][3].ToString().Trim() == "6") { b.Rows[t][3] = "کاربری صنعتی، صنعتی-تأسیساتی"; }
-                        if (b.Rows[t][3].ToString().Trim() == "7") { b.Rows[t][3] = "اصطبل، محل نگهداری دام، انبار، سایبان"; }
-                        if (b.Rows[t][4].ToString().Trim() == "0") { b.Rows[t][4] = "مطابق ضوابط"; }
-                        if (b.Rows[t][4].ToString().Trim() == "1") { b.Rows[t][4] = "خارج از ضوابط"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "0") { dt.Rows[t][2] = "الف"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "1") { dt.Rows[t][2] = "ب"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "2") { dt.Rows[t][2] = "ج"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "3") { dt.Rows[t][2] = "د"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "4") { dt.Rows[t][2] = "ه"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "0") { dt.Rows[t][3] = "مسکونی ، پارکینگ،انبار،مشاعات و غیره"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "1") { dt.Rows[t][3] = "مجتمع مسکونی (چند واحدی)"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "2") { dt.Rows[t][3] = "تجاری، مجتمع تجاری متمرکز"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "3") { dt.Rows[t][3] = "اداری"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "4") { dt.Rows[t][3] = "سایر کاربریها شامل: گردشگری، آموزشی، ورزشی، بهداشتی و درمانی، و غیره"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "5") { dt.Rows[t][3] = "انواع کاربری کشاورزی (دامداری، مرغداری، پرورش ماهی، گلخانه و نظایر آنها)"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "6") { dt.Rows[t][3] = "کاربری صنعتی، صنعتی-تأسیساتی"; }
+                        if (dt.Rows[t][3].ToString().Trim() == "7") { dt.Rows[t][3] = "اصطبل، محل نگهداری دام، انبار، سایبان"; }
+                        if (dt.Rows[t][4].ToString().Trim() == "0") { dt.Rows[t][4] = "مطابق ضوابط"; }
+                        if (dt.Rows[t][4].ToString().Trim() == "1") { dt.Rows[t][4] = "خارج از ضوابط"; }
 
                     }
 
@@ -218,7 +218,7 @@ namespace Bravara
             }
             catch { }
 
-            DgDarsadParvane.DataSource = b;
+            DgDarsadParvane.DataSource = dt;
             DgDarsadParvane.RootTable.SortKeys.Clear();
             DgDarsadParvane.RootTable.AllowEdit = InheritableBoolean.True;
             if (dgcount == 1)
@@ -276,39 +276,39 @@ namespace Bravara
         public void dgshowDaftarche()
         {
             toolStripButton1.Visible = true;
-            System.Data.DataTable b = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";
             if (ChSal.Checked) wher = "  and  DateAs>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  DateAs<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
-            b = ClsFunction.FunQry(false, "select IdZ, Id, cast (NoeGroh as nvarchar(10)) as NoeGroh , Darsad, DateAs, DateTa, Shath,NoeAvarez  from Table_ER_Zarayeb where  IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' " + wher + "  order by Id");
+            dt = ClsFunction.FunQry(false, "select IdZ, Id, cast (NoeGroh as nvarchar(10)) as NoeGroh , Darsad, DateAs, DateTa, Shath,NoeAvarez  from Table_ER_Zarayeb where  IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' " + wher + "  order by Id");
             try
             {
                 DgDaftarche.DataSource = null;
-                if (b.Rows.Count > 0)
+                if (dt.Rows.Count > 0)
                 {
-                    for (int t = 0; t <= b.Rows.Count - 1; t++)
+                    for (int t = 0; t <= dt.Rows.Count - 1; t++)
                     {
-                        if (b.Rows[t][2].ToString().Trim() == "0") { b.Rows[t][2] = "الف"; }
-                        if (b.Rows[t][2].ToString().Trim() == "1") { b.Rows[t][2] = "ب"; }
-                        if (b.Rows[t][2].ToString().Trim() == "2") { b.Rows[t][2] = "ج"; }
-                        if (b.Rows[t][2].ToString().Trim() == "3") { b.Rows[t][2] = "د"; }
-                        if (b.Rows[t][2].ToString().Trim() == "4") { b.Rows[t][2] = "ه"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "0") { dt.Rows[t][2] = "الف"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "1") { dt.Rows[t][2] = "ب"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "2") { dt.Rows[t][2] = "ج"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "3") { dt.Rows[t][2] = "د"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "4") { dt.Rows[t][2] = "ه"; }
 
                     }
-                    for (int t = 0; t <= b.Rows.Count - 1; t++)
+                    for (int t = 0; t <= dt.Rows.Count - 1; t++)
                     {
-                        if (b.Rows[t][7].ToString().Trim() == "0") { b.Rows[t][7] = "عوارض بر دیوارکشی از نوع بتنی تا ارتفاع 1/5 متر"; }
-                        if (b.Rows[t][7].ToString().Trim() == "1") { b.Rows[t][7] = "عوارض بر دیوار کشی از نوع بتنی با ارتفاع بیش از 1/5 متر"; }
-                        if (b.Rows[t][7].ToString().Trim() == "2") { b.Rows[t][7] = "عوارض بر دیوارکشی از نوع آجری تا ارتفاع 1/5 متر"; }
-                        if (b.Rows[t][7].ToString().Trim() == "3") { b.Rows[t][7] = "عوارض بر دیوارکشی از نوع آجری با ارتفاع بیش از 1/5 متر"; }
-                        if (b.Rows[t][7].ToString().Trim() == "4") { b.Rows[t][7] = "عوارض بر دیوار کشی از نوع فلزی، فنس و غیره تا ارتفاع 1/5 متر"; }
-                        if (b.Rows[t][7].ToString().Trim() == "5") { b.Rows[t][7] = "عوارض بر دیوار کشی از نوع فلزی ، فنس و غیره با ارتفاع بیش از 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "0") { dt.Rows[t][7] = "عوارض بر دیوارکشی از نوع بتنی تا ارتفاع 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "1") { dt.Rows[t][7] = "عوارض بر دیوار کشی از نوع بتنی با ارتفاع بیش از 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "2") { dt.Rows[t][7] = "عوارض بر دیوارکشی از نوع آجری تا ارتفاع 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "3") { dt.Rows[t][7] = "عوارض بر دیوارکشی از نوع آجری با ارتفاع بیش از 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "4") { dt.Rows[t][7] = "عوارض بر دیوار کشی از نوع فلزی، فنس و غیره تا ارتفاع 1/5 متر"; }
+                        if (dt.Rows[t][7].ToString().Trim() == "5") { dt.Rows[t][7] = "عوارض بر دیوار کشی از نوع فلزی ، فنس و غیره با ارتفاع بیش از 1/5 متر"; }
                     }
 
                 }
             }
             catch { }
 
-            DgDaftarche.DataSource = b;
+            DgDaftarche.DataSource = dt;
             DgDaftarche.RootTable.SortKeys.Clear();
             DgDaftarche.RootTable.AllowEdit = InheritableBoolean.True;
             if (dgcount == 1)
@@ -362,26 +362,26 @@ namespace Bravara
         public void dgshowDarsadParvaneQ()
         {
             toolStripButton1.Visible = true;
-            System.Data.DataTable b = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";
             if (ChSal.Checked) wher = "  and  DateAs>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  DateAs<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
-            b = ClsFunction.FunQry(false, "select IdZ, Id,  cast(Karbari as nvarchar(10)) as Karbari, Tabage, DateAs, DateTa, Darsad, Zarib, ArzeMabarAz, ArzeMabarTa, Sharh from    Table_ER_ZarayebParvaneQ where  code_dy='" + ClsFunction.code_dy + "'  and  IdZ='" + CodeList + "' " + wher + "  order by Id");
+            dt = ClsFunction.FunQry(false, "select IdZ, Id,  cast(Karbari as nvarchar(10)) as Karbari, Tabage, DateAs, DateTa, Darsad, Zarib, ArzeMabarAz, ArzeMabarTa, Sharh from    Table_ER_ZarayebParvaneQ where  code_dy='" + ClsFunction.code_dy + "'  and  IdZ='" + CodeList + "' " + wher + "  order by Id");
             try
             {
                 DgDarsadParvaneQ.DataSource = null;
             
-                if (b.Rows.Count > 0)
+                if (dt.Rows.Count > 0)
                 {
-                    for (int t = 0; t <= b.Rows.Count - 1; t++)
+                    for (int t = 0; t <= dt.Rows.Count - 1; t++)
                     {
-                        if (b.Rows[t][2].ToString().Trim() == "0") { b.Rows[t][2] = "مسکونی ، پارکینگ،انبار،مشاعات و غیره"; }
-                        if (b.Rows[t][2].ToString().Trim() == "1") { b.Rows[t][2] = "مجتمع مسکونی (چند واحدی)"; }
-                        if (b.Rows[t][2].ToString().Trim() == "2") { b.Rows[t][2] = "تجاری، مجتمع تجاری متمرکز"; }
-                        if (b.Rows[t][2].ToString().Trim() == "3") { b.Rows[t][2] = "اداری"; }
-                        if (b.Rows[t][2].ToString().Trim() == "4") { b.Rows[t][2] = "سایر کاربریها شامل: گردشگری، آموزشی، ورزشی، بهداشتی و درمانی، و غیره"; }
-                        if (b.Rows[t][2].ToString().Trim() == "5") { b.Rows[t][2] = "انواع کاربری کشاورزی (دامداری، مرغداری، پرورش ماهی، گلخانه و نظایر آنها)"; }
-                        if (b.Rows[t][2].ToString().Trim() == "6") { b.Rows[t][2] = "کاربری صنعتی، صنعتی-تأسیساتی"; }
-                        if (b.Rows[t][2].ToString().Trim() == "7") { b.Rows[t][2] = "اصطبل، محل نگهداری دام، انبار، سایبان"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "0") { dt.Rows[t][2] = "مسکونی ، پارکینگ،انبار،مشاعات و غیره"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "1") { dt.Rows[t][2] = "مجتمع مسکونی (چند واحدی)"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "2") { dt.Rows[t][2] = "تجاری، مجتمع تجاری متمرکز"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "3") { dt.Rows[t][2] = "اداری"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "4") { dt.Rows[t][2] = "سایر کاربریها شامل: گردشگری، آموزشی، ورزشی، بهداشتی و درمانی، و غیره"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "5") { dt.Rows[t][2] = "انواع کاربری کشاورزی (دامداری، مرغداری، پرورش ماهی، گلخانه و نظایر آنها)"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "6") { dt.Rows[t][2] = "کاربری صنعتی، صنعتی-تأسیساتی"; }
+                        if (dt.Rows[t][2].ToString().Trim() == "7") { dt.Rows[t][2] = "اصطبل، محل نگهداری دام، انبار، سایبان"; }
                     
                     }
 
@@ -389,7 +389,7 @@ namespace Bravara
             }
             catch { }
 
-            DgDarsadParvaneQ.DataSource = b;
+            DgDarsadParvaneQ.DataSource = dt;
             DgDarsadParvaneQ.RootTable.SortKeys.Clear();
             DgDarsadParvaneQ.RootTable.AllowEdit = InheritableBoolean.True;
             if (dgcount == 1)
@@ -433,13 +433,13 @@ namespace Bravara
         public void dgshowZaraibOR()
         {
             toolStripButton1.Visible = true;
-            System.Data.DataTable b = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";
             if (ChSal.Checked) wher = "  and  Tarikh_Az>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  Tarikh_Az<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
-            b = ClsFunction.FunQry(false, "select Id, DarsadZ, Tarikh_Az, Tarikh_Ta, SharhZA  from Table_ER_ZarayebOr where  NoeZarib='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' " + wher + "  order by Id");
+            dt = ClsFunction.FunQry(false, "select Id, DarsadZ, Tarikh_Az, Tarikh_Ta, SharhZA  from Table_ER_ZarayebOr where  NoeZarib='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' " + wher + "  order by Id");
             try { DgZaribOR.DataSource = null; }
             catch { }
-            DgZaribOR.DataSource = b;
+            DgZaribOR.DataSource = dt;
             DgZaribOR.RootTable.SortKeys.Clear();
             DgZaribOR.RootTable.AllowEdit = InheritableBoolean.True;
             if (dgcount == 1)
