@@ -16,7 +16,7 @@ namespace Bravara
 
         public void DgshowArzesh()
         {
-            System.Data.DataTable bg = new System.Data.DataTable();
+            System.Data.DataTable dt = new System.Data.DataTable();
             string wher = "";string wher2 = "";
             toolStripButton1.Visible = false;
             if (ClsFunction.code_dy.Substring(0, 2) != "26" & ClsFunction.code_dy.Substring(0, 2) != "04")
@@ -30,30 +30,30 @@ namespace Bravara
                 wher2 = "  and  Active='true'  ";
                 wher = "  where Noe<>11  ";
             }
-            bg = ClsFunction.FunQry(false, "select Id,Noe As NoeA, case when Noe='0' then N'حصار کشی' else  case when Noe='1' then N'عوارض صدور پروانه ساختمان'   else N'عوارض آتش نشانی' end  end as  Noe, Name, Sharh  from Table_ER_ZarayebList " + wher + " " + wher2 + " order by Id");
+            dt = ClsFunction.FunQry(false, "select Id,Noe As NoeA, case when Noe='0' then N'حصار کشی' else  case when Noe='1' then N'عوارض صدور پروانه ساختمان'   else N'عوارض آتش نشانی' end  end as  Noe, Name, Sharh  from Table_ER_ZarayebList " + wher + " " + wher2 + " order by Id");
 
-            if (bg.Rows.Count > 0)
+            if (dt.Rows.Count > 0)
             {
-                for (int s = 0; s < bg.Rows.Count; s++)
+                for (int s = 0; s < dt.Rows.Count; s++)
                 {
-                    if (bg.Rows[s][1].ToString().Trim() == "0") { bg.Rows[s][2] = "حصار کشی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "1") { bg.Rows[s][2] = "عوارض صدور پروانه ساختمان"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "2") { bg.Rows[s][2] = "عوارض آتش نشانی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "3") { bg.Rows[s][2] = "کارمزد پروانه المثنی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "4") { bg.Rows[s][2] = "تغییر کاربری اراضی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "5") { bg.Rows[s][2] = "مبالغ فعالیت و حرفه"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "6") { bg.Rows[s][2] = "ضریب تابلوهای تبلیغاتی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "7") { bg.Rows[s][2] = "کرایه ماشین آلات"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "8") { bg.Rows[s][2] = "جریمه تخلیه نخاله"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "9") { bg.Rows[s][2] = "قطع درختان"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "10") { bg.Rows[s][2] = "تفکیک عرصه"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "11") { bg.Rows[s][2] = "حفاری"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "12") { bg.Rows[s][2] = "عوارض فعالیت های فصلی و دائم"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "13") { bg.Rows[s][2] = "عوارض الحاق به محدوده روستا"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "14") { bg.Rows[s][2] = "عوارض ارزش افزوده ناشی از الحاق به بافت و تغییر کاربری عرصه در اجرای طرح های توسعه روستایی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "15") { bg.Rows[s][2] = "عوارض ارزش افزوده ناشی از اجرای طرح های عمران روستایی"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "16") { bg.Rows[s][2] = "عوارض مستحدثات واقع در محوطه املاک (آلاچیق، پارکینگ مسقف، استخر)"; }
-                    if (bg.Rows[s][1].ToString().Trim() == "17") { bg.Rows[s][2] = "عوارض صدور مجوز احداث و نصب تاسیسات روستایی ( دکلها ، تجهیزات و آنتن های مخابراتی ، ترانسفورماتور ها و نظائر آنها )"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "0") { dt.Rows[s][2] = "حصار کشی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "1") { dt.Rows[s][2] = "عوارض صدور پروانه ساختمان"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "2") { dt.Rows[s][2] = "عوارض آتش نشانی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "3") { dt.Rows[s][2] = "کارمزد پروانه المثنی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "4") { dt.Rows[s][2] = "تغییر کاربری اراضی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "5") { dt.Rows[s][2] = "مبالغ فعالیت و حرفه"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "6") { dt.Rows[s][2] = "ضریب تابلوهای تبلیغاتی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "7") { dt.Rows[s][2] = "کرایه ماشین آلات"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "8") { dt.Rows[s][2] = "جریمه تخلیه نخاله"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "9") { dt.Rows[s][2] = "قطع درختان"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "10") { dt.Rows[s][2] = "تفکیک عرصه"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "11") { dt.Rows[s][2] = "حفاری"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "12") { dt.Rows[s][2] = "عوارض فعالیت های فصلی و دائم"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "13") { dt.Rows[s][2] = "عوارض الحاق به محدوده روستا"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "14") { dt.Rows[s][2] = "عوارض ارزش افزوده ناشی از الحاق به بافت و تغییر کاربری عرصه در اجرای طرح های توسعه روستایی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "15") { dt.Rows[s][2] = "عوارض ارزش افزوده ناشی از اجرای طرح های عمران روستایی"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "16") { dt.Rows[s][2] = "عوارض مستحدثات واقع در محوطه املاک (آلاچیق، پارکینگ مسقف، استخر)"; }
+                    if (dt.Rows[s][1].ToString().Trim() == "17") { dt.Rows[s][2] = "عوارض صدور مجوز احداث و نصب تاسیسات روستایی ( دکلها ، تجهیزات و آنتن های مخابراتی ، ترانسفورماتور ها و نظائر آنها )"; }
                     
                 }
             }
@@ -62,7 +62,7 @@ namespace Bravara
                 Dg.DataSource = null;
             }
             catch { }
-            Dg.DataSource = bg;
+            Dg.DataSource = dt;
             Dg.RootTable.SortKeys.Clear();
             Dg.RootTable.AllowEdit = InheritableBoolean.True;
             if (dgcount == 1)
