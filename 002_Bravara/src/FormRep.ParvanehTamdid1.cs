@@ -112,10 +112,9 @@ namespace Bravara
 
             ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter();
             barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE;
-            ZXing.BarcodeWriter writer = barcodeWriter;
             // The QR code encodes the online verification URL for this code_dy and Id, so the
             // printed certificate can be checked against the server copy.
-            Bitmap bmp = (Bitmap)writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            Bitmap bmp = (Bitmap)barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
             Bitmap newImage = new Bitmap((Image)bmp);
             // The bitmap goes through a file under the working directory's Temporary folder only
             // to get its bytes. The folder must exist. A Save failure is not caught here; a

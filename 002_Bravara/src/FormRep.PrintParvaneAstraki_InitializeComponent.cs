@@ -99,13 +99,12 @@ namespace Bravara
 
             var writer = new ZXing.BarcodeWriter();
             writer.Format = ZXing.BarcodeFormat.QR_CODE;
-            ZXing.BarcodeWriter barc = writer;
 
             // With Id "0" no QR code or signatory is loaded, and those tables reach the report
             // empty.
             if (Id != "0")
             {
-                var b = barc.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id + "");
+                var b = writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id + "");
 
                 Bitmap newBitmap = new Bitmap(b);
 
