@@ -108,13 +108,13 @@ namespace Bravara
 
             da7.Fill(dst, "H_Table_Parvane7");
 
-            var qcw = new ZXing.BarcodeWriter();
-            qcw.Format = ZXing.BarcodeFormat.QR_CODE;
+            var writer = new ZXing.BarcodeWriter();
+            writer.Format = ZXing.BarcodeFormat.QR_CODE;
 
 
             // The QR encodes a link to the online copy of this permit, keyed by the trimmed
             // village code and the permit id, so the printed code leads back to the same record.
-            var d = qcw.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=6&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            var d = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=6&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
             var img = new System.Drawing.Bitmap((Image)d);
             // The bitmap goes through a file in the Temporary folder under the working directory
             // and is read back as bytes for the database. If that folder is missing, the save
