@@ -241,8 +241,7 @@ namespace Bravara
                 }
 
                 DataTable _Tbl = new DataTable();
-                bool bbhuul = false;
-                _Tbl = ClsFunction.FunQry(bbhuul, "select TmabSa  from " +
+                _Tbl = ClsFunction.FunQry(false, "select TmabSa  from " +
                                                   "Table_ER_ZarayebListMashin " +
                                                   "where code_dy='" + ClsFunction.code_dy + "' and  IdM='" + TNoeM.Text.Trim().Replace("'", "''") + "'" +
                                                   "  and  TDateAsM<='" + TDate15.Text.Trim().Replace("'", "''") + "'  and (  TDateTaM>='" + TDate15.Text.Trim().Replace("'", "''") + "' or TDateTaM='') " +
@@ -358,8 +357,7 @@ namespace Bravara
                 }
 
                 DataTable _Tbl = new DataTable();
-                bool bbhuul = false;
-                _Tbl = ClsFunction.FunQry(bbhuul, "select TZaribt  from Table_ER_ZarayebListTablo where   " +
+                _Tbl = ClsFunction.FunQry(false, "select TZaribt  from Table_ER_ZarayebListTablo where   " +
                                                   "code_dy='" + ClsFunction.code_dy + "' and  code_dy='" + ClsFunction.code_dy + "' and  CoNt='" + Co1_13.SelectedIndex + "'" +
                                                   "  and  TDateAsT>='" + TDate13.Text.Trim().Replace("'", "''") + "'  and (  TDateTaT<='" + TDate13.Text.Trim().Replace("'", "''") + "' or TDateTaT='') " +
                                                   "ORDER BY Id DESC  ");
