@@ -382,8 +382,7 @@ namespace Bravara
                             dt = ClsFunction.FunQry(false, "select sum(MizanMalekiat) AS MizanMalekiat from Table_ER_Zamin_Sanad where code_dy='" + ClsFunction.code_dy + "'  and CodeZamin ='" + CodeZamin.ToString().Trim() + "' and Id<>'" + SqlText(TId.Text.Trim()) + "' and Id<>'0' ");
                             if (dt.Rows.Count > 0)
                             {
-                                string aaqq = TMizanMalekiat.Text;
-                                double vv = Convert.ToDouble(aaqq);
+                                double vv = Convert.ToDouble(TMizanMalekiat.Text);
                                 if (Convert.ToDouble(dt.Rows[0]["MizanMalekiat"].ToString()) + Convert.ToDouble(TMizanMalekiat.Text.Trim()) > 6)
                                 {
                                     DialogResult result = MsgBox.ShowMessage(0, "میزان مالکیت بیشتر از شش دانگ می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
