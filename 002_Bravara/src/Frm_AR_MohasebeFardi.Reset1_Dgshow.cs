@@ -392,45 +392,45 @@ namespace Bravara {
             {
                 lstr = "  and  DateAvarez>='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/01/01'  and  DateAvarez<='" + Fensaro.set_data.date_roze.Substring(0, 4) + "/12/30'  ";
             }
-            DataTable doppry = new DataTable();
-            doppry = ClsFunction.FunQry(false,"select Id,CodeKhanevar, IdShaksh, NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardi.Avarez and code_dy='"+ClsFunction.code_dy+"') as Avarez "+
+            DataTable dt = new DataTable();
+            dt = ClsFunction.FunQry(false,"select Id,CodeKhanevar, IdShaksh, NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardi.Avarez and code_dy='"+ClsFunction.code_dy+"') as Avarez "+
             " ,cast( Noe as nvarchar(10)) as Noe , cast(NoeSayer as nvarchar(10)) as  NoeSayer, ZaribAvarez, Shart_T, ToleHesar, DateAvarez, Sharh, Mab,NameShaksh as  LastNameTag,DarsadTakhpiph,Takhpiph  ,Mab-Takhpiph as MabKol "+
                 " from Table_AR_MohasebeFardi where  Avarez='" + TAvarez.Tag.ToString() + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' " + lstr +" order by Id");
 
 
             try
             {
-                if (doppry.Rows.Count > 0)
+                if (dt.Rows.Count > 0)
                 {
-                    for (int i = 0; i <= doppry.Rows.Count - 1; i++)
+                    for (int i = 0; i <= dt.Rows.Count - 1; i++)
                     {
-                        if (doppry.Rows[i][5].ToString().Trim() == "0") doppry.Rows[i][5] = "مسکونی";
-                        if (doppry.Rows[i][5].ToString().Trim() == "1") doppry.Rows[i][5] = "تجاری";
-                        if (doppry.Rows[i][5].ToString().Trim() == "2") doppry.Rows[i][5] = "اداری";
-                        if (doppry.Rows[i][5].ToString().Trim() == "3") doppry.Rows[i][5] = "سایر";
+                        if (dt.Rows[i][5].ToString().Trim() == "0") dt.Rows[i][5] = "مسکونی";
+                        if (dt.Rows[i][5].ToString().Trim() == "1") dt.Rows[i][5] = "تجاری";
+                        if (dt.Rows[i][5].ToString().Trim() == "2") dt.Rows[i][5] = "اداری";
+                        if (dt.Rows[i][5].ToString().Trim() == "3") dt.Rows[i][5] = "سایر";
 
-                        if (doppry.Rows[i][6].ToString().Trim() == "0") doppry.Rows[i][6] = "خدماتی ، آموزشی ، فرهنگی ، بهداشتی - درمانی ، تفریحی - ورزشی ، گردشگری ، هتلداری و ...";
-                        if (doppry.Rows[i][6].ToString().Trim() == "1") doppry.Rows[i][6] = "صنعتی - کارگاهی ، حمل و نقل ، انبار و توقفگاه";
-                        if (doppry.Rows[i][6].ToString().Trim() == "2") doppry.Rows[i][6] = "باغات ، اراضی مزروعی آبی ، دامپروری ، پرورش طیور و آبزیان ، پرورش گل و گیاه و ...";
-                        if (doppry.Rows[i][6].ToString().Trim() == "3") doppry.Rows[i][6] = "اراضی مزروعی دیمی";
-                        if (doppry.Rows[i][6].ToString().Trim() == "4") doppry.Rows[i][6] = "سایر";
+                        if (dt.Rows[i][6].ToString().Trim() == "0") dt.Rows[i][6] = "خدماتی ، آموزشی ، فرهنگی ، بهداشتی - درمانی ، تفریحی - ورزشی ، گردشگری ، هتلداری و ...";
+                        if (dt.Rows[i][6].ToString().Trim() == "1") dt.Rows[i][6] = "صنعتی - کارگاهی ، حمل و نقل ، انبار و توقفگاه";
+                        if (dt.Rows[i][6].ToString().Trim() == "2") dt.Rows[i][6] = "باغات ، اراضی مزروعی آبی ، دامپروری ، پرورش طیور و آبزیان ، پرورش گل و گیاه و ...";
+                        if (dt.Rows[i][6].ToString().Trim() == "3") dt.Rows[i][6] = "اراضی مزروعی دیمی";
+                        if (dt.Rows[i][6].ToString().Trim() == "4") dt.Rows[i][6] = "سایر";
                     }
-                    for (int i = 0; i <= doppry.Rows.Count - 1; i++)
+                    for (int i = 0; i <= dt.Rows.Count - 1; i++)
                     {
 
-                        if (doppry.Rows[i][7].ToString().Trim() == "0") doppry.Rows[i][7] = "عوارض بر دیوارکشی از نوع بتنی تا ارتفاع 1/5 متر";
-                        if (doppry.Rows[i][7].ToString().Trim() == "1") doppry.Rows[i][7] = "عوارض بر دیوار کشی از نوع بتنی با ارتفاع بیش از 1/5 متر";
-                        if (doppry.Rows[i][7].ToString().Trim() == "2") doppry.Rows[i][7] = "عوارض بر دیوارکشی از نوع آجری تا ارتفاع 1/5 متر";
-                        if (doppry.Rows[i][7].ToString().Trim() == "3") doppry.Rows[i][7] = "عوارض بر دیوارکشی از نوع آجری با ارتفاع بیش از 1/5 متر";
-                        if (doppry.Rows[i][7].ToString().Trim() == "4") doppry.Rows[i][7] = "عوارض بر دیوار کشی از نوع فلزی، فنس و غیره تا ارتفاع 1/5 متر";
-                        if (doppry.Rows[i][7].ToString().Trim() == "5") doppry.Rows[i][7] = "عوارض بر دیوار کشی از نوع فلزی ، فنس و غیره با ارتفاع بیش از 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "0") dt.Rows[i][7] = "عوارض بر دیوارکشی از نوع بتنی تا ارتفاع 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "1") dt.Rows[i][7] = "عوارض بر دیوار کشی از نوع بتنی با ارتفاع بیش از 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "2") dt.Rows[i][7] = "عوارض بر دیوارکشی از نوع آجری تا ارتفاع 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "3") dt.Rows[i][7] = "عوارض بر دیوارکشی از نوع آجری با ارتفاع بیش از 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "4") dt.Rows[i][7] = "عوارض بر دیوار کشی از نوع فلزی، فنس و غیره تا ارتفاع 1/5 متر";
+                        if (dt.Rows[i][7].ToString().Trim() == "5") dt.Rows[i][7] = "عوارض بر دیوار کشی از نوع فلزی ، فنس و غیره با ارتفاع بیش از 1/5 متر";
                     }
-                    for (int i = 0; i <= doppry.Rows.Count - 1; i++)
+                    for (int i = 0; i <= dt.Rows.Count - 1; i++)
                     {
-                        if (doppry.Rows[i][8].ToString().Trim() == "0") doppry.Rows[i][8] = "افراد بهزیستی";
-                        if (doppry.Rows[i][8].ToString().Trim() == "1") doppry.Rows[i][8] = "کمیته امداد";
-                        if (doppry.Rows[i][8].ToString().Trim() == "2") doppry.Rows[i][8] = "مجوز شورا";
-                        if (doppry.Rows[i][8].ToString().Trim() == "3") doppry.Rows[i][8] = "ندارد";
+                        if (dt.Rows[i][8].ToString().Trim() == "0") dt.Rows[i][8] = "افراد بهزیستی";
+                        if (dt.Rows[i][8].ToString().Trim() == "1") dt.Rows[i][8] = "کمیته امداد";
+                        if (dt.Rows[i][8].ToString().Trim() == "2") dt.Rows[i][8] = "مجوز شورا";
+                        if (dt.Rows[i][8].ToString().Trim() == "3") dt.Rows[i][8] = "ندارد";
                     }
                 }
             }
@@ -438,7 +438,7 @@ namespace Bravara {
 
             try { Dg.DataSource = null; }
             catch { }
-            Dg.DataSource = doppry;
+            Dg.DataSource = dt;
             Dg.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False;
             Dg.RootTable.SortKeys.Clear();
             if (dgcount == 1)
