@@ -374,16 +374,16 @@ namespace Bravara
 
 
 
-                DataTable gh = new DataTable();
-                DataTable z1 = new DataTable();
+                DataTable dtGroh = new DataTable();
+                DataTable dtArzesh = new DataTable();
 
 
                 DataTable dttable = new DataTable();
-                gh = ClsFunction.FunQry(false, @" select Groh from dehyari where " +
+                dtGroh = ClsFunction.FunQry(false, @" select Groh from dehyari where " +
                                          " Ltrim(Rtrim(code_a)) + '/' + Ltrim(Rtrim(code_sh)) + '/' + Ltrim(Rtrim(code_b)) + '/' + " +
                                           "Ltrim(Rtrim(code_da)) + '/' + Ltrim(Rtrim(code_dy))  ='" + ClsFunction.code_dy + "'   ");
                 // Without a matching dehyari row the method returns silently.
-                if (gh.Rows.Count < 1) return;
+                if (dtGroh.Rows.Count < 1) return;
 
                 // Indexes 0 and 1 map to series 0, index 2 to series 1, and anything above to
                 // series 2.
@@ -391,14 +391,14 @@ namespace Bravara
                 if (Co2_13.SelectedIndex < 2) SerieAmar = "0";//اصلی پایه
                 if (Co2_13.SelectedIndex == 2) SerieAmar = "1";//غیر اصلی یایه
                 if (Co2_13.SelectedIndex > 2) SerieAmar = "2";
-                z1 = ClsFunction.FunQry(false, " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from " +
+                dtArzesh = ClsFunction.FunQry(false, " select Mab, TAsArzMabar, TTaArzMabar, TZaArzMabar, TAsArzMabar2, TTaArzMabar2, TZaArzMabar2 from " +
                                                              @"Table_ER_ArzeshMamelat where       code_dy='" + ClsFunction.code_dy + "'  and    " +
                                                              @"Noe='" + SerieAmar + "'   and    DateAs <='" + TDate13.Text.Replace("'", "''") + "'  and  " +
                                                              @"(DateTa >='" + TDate13.Text.Replace("'", "''") + "' or DateTa='')  ORDER BY   Id DESC  ");
 
                 // Without a dated value row for the series the method returns silently.
-                if (z1.Rows.Count < 1) return;
-                double HazinehSakht = ClsFunction.Val(z1.Rows[0]["Mab"].ToString().Trim());
+                if (dtArzesh.Rows.Count < 1) return;
+                double HazinehSakht = ClsFunction.Val(dtArzesh.Rows[0]["Mab"].ToString().Trim());
                 // The rounding happens before the 1% is applied, so the result can carry a
                 // fraction. Example: 2000000 × 100 + 500000 × 20 = 210000000, and 1% of that is
                 // 2100000.
