@@ -435,15 +435,15 @@ namespace Bravara
 
                 // Each unit of TOmreDarakht costs 750000, plus TDarsadAzaf percent of that amount.
                 // Example: 10 units give 7500000 + 750000 = 8250000.
-                double gh = Math.Round(ClsFunction.Val(TOmreDarakht.Text) * 750000) +
+                double mablagh = Math.Round(ClsFunction.Val(TOmreDarakht.Text) * 750000) +
                     Math.Round((ClsFunction.Val(TOmreDarakht.Text) * 750000) * ClsFunction.Val(TDarsadAzaf.Text) / 100);
 
                 // The checkbox halves the amount, e.g. 8250000 becomes 4125000.
-                if (ChGAmd.Checked) gh = Math.Round(gh / 2);
+                if (ChGAmd.Checked) mablagh = Math.Round(mablagh / 2);
                 // The minimum of 1000000 is applied after halving, so a halved amount never drops
                 // below it.
-                if (gh < 1000000) gh = 1000000;
-                TMabAvarez12.Text = gh.ToString();
+                if (mablagh < 1000000) mablagh = 1000000;
+                TMabAvarez12.Text = mablagh.ToString();
                 TMabkol12.Text = (ClsFunction.Val(TMabAvarez12.Text.Trim()) - ClsFunction.Val(TMT12.Text)).ToString();
             }
             catch { }
