@@ -254,21 +254,21 @@ namespace Bravara
 
                 if (dr == DialogResult.Yes)
                 {
-                    // For an update, kkk stays as the typed Id. The detail delete and the inserts
+                    // For an update, IdParvane stays as the typed Id. The detail delete and the inserts
                     // below then target the same record that the update changed.
-                    string kkk=this.TId2.Text.Trim();
+                    string IdParvane=this.TId2.Text.Trim();
            			if(this.TId2.Enabled)
 					{
 					
 				//zakhire	
-                      kkk = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", this.TId2.Text.Trim(), "");
+                      IdParvane = ClsFunction.MaxId("Table_AR_MohasebeFardiParvane", this.TId2.Text.Trim(), "");
 				
 				
 				
 				SqlCommand mycom = new SqlCommand(" insert into Table_AR_MohasebeFardiParvane (code_dy, Id, CodeKhanevar, IdShaksh, IdZamin, TShSabti, TNameShakhash2, Co1_2, TDate2, MohatPay, TMasahatK, TArzeMabar, CoZavabet, ChSaken2, TMsahatHamkaf, TAvarezHamkaf, TMsahatAval,    TAvarezAval, CoPishamadgiAval, TMsahatPAval, TAvarezPAval, TMsahatDovom, TAvarezDovom, CoPishamadgiDovom, TMsahatPDovom, TAvarezPDovom, TSumAvarez, TAvarezFazayeSabz, TAvarezAtash,             TAvarezKarshenasi, TMabAvarez2, TDT2, TMT2, TMabkol2, TSharh2, Avarez,Shart_T )  values (@code_dy, @Id, @CodeKhanevar, @IdShaksh, @IdZamin, @TShSabti, @TNameShakhash2, @Co1_2, @TDate2, @MohatPay, @TMasahatK, @TArzeMabar, @CoZavabet, @ChSaken2, @TMsahatHamkaf, @TAvarezHamkaf, @TMsahatAval,    @TAvarezAval, @CoPishamadgiAval, @TMsahatPAval, @TAvarezPAval, @TMsahatDovom, @TAvarezDovom, @CoPishamadgiDovom, @TMsahatPDovom, @TAvarezPDovom, @TSumAvarez, @TAvarezFazayeSabz, @TAvarezAtash,             @TAvarezKarshenasi, @TMabAvarez2, @TDT2, @TMT2, @TMabkol2, @TSharh2, @Avarez,@Shart_T)", Fensaro.set_data.con);
 
 				mycom.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-				mycom.Parameters.AddWithValue("Id", kkk);
+				mycom.Parameters.AddWithValue("Id", IdParvane);
 				mycom.Parameters.AddWithValue("CodeKhanevar", CodeKhanevar2);
 				mycom.Parameters.AddWithValue("IdShaksh", IdShaksh2);
 
@@ -399,7 +399,7 @@ namespace Bravara
 				// does not duplicate them. Nothing wraps these statements in a transaction. A
 				// failure partway through leaves the record with only some of its detail rows.
 				SqlCommand mycomd = new SqlCommand(" delete  from  Table_AR_MohasebeFardiParvaneM  where  NoeA='0' and  Id = @Id and  code_dy=@code_dy  ", Fensaro.set_data.con);
-				mycomd.Parameters.AddWithValue("Id", kkk);
+				mycomd.Parameters.AddWithValue("Id", IdParvane);
 				mycomd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
 				mycomd.ExecuteNonQuery();
 				// Rows.Count includes the new-row placeholder when AllowUserToAddRows is on. Its
@@ -409,7 +409,7 @@ namespace Bravara
 				SqlCommand mycomm = new SqlCommand(" insert into  Table_AR_MohasebeFardiParvaneM ( NoeA,code_dy, Id, R, Noe, Masahat, PRBazSh, PRBsaSh, PRBazHa, PRBasHa, MabA, MPRBazSh, MPRBsaSh, MPRBazHa, MPRBasHa )  values ('0',  @code_dy, @Id, @R, @Noe, @Masahat, @PRBazSh, @PRBsaSh, @PRBazHa, @PRBasHa, @MabA, @MPRBazSh, @MPRBsaSh, @MPRBazHa, @MPRBasHa) ", Fensaro.set_data.con);
 
 				mycomm.Parameters.AddWithValue("code_dy", ClsFunction.code_dy);
-				mycomm.Parameters.AddWithValue("Id", kkk);
+				mycomm.Parameters.AddWithValue("Id", IdParvane);
 				// R is renumbered from 1 in grid order on every save. The stored row numbers
 				// always follow the current on-screen order.
 				mycomm.Parameters.AddWithValue("R", (i + 1).ToString());
