@@ -765,9 +765,9 @@ namespace Bravara
                 }
                 try
                 {
-                    DataTable Darc = new DataTable();
-                    Darc = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
-                    if (Darc.Rows.Count > 0)
+                    DataTable dtEx = new DataTable();
+                    dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+                    if (dtEx.Rows.Count > 0)
                     {
                         System.Diagnostics.Process.Start(Path);
                     }
@@ -1191,9 +1191,9 @@ namespace Bravara
                 }
                 try
                 {
-                    DataTable Darc = new DataTable();
-                    Darc = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
-                    if (Darc.Rows.Count > 0)
+                    DataTable dtEx = new DataTable();
+                    dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+                    if (dtEx.Rows.Count > 0)
                     {
                         System.Diagnostics.Process.Start(Path);
                     }
@@ -1233,9 +1233,9 @@ namespace Bravara
                 }
                 try
                 {
-                    DataTable Darc = new DataTable();
-                    Darc = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
-                    if (Darc.Rows.Count > 0)
+                    DataTable dtEx = new DataTable();
+                    dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+                    if (dtEx.Rows.Count > 0)
                     {
                         System.Diagnostics.Process.Start(Path);
                     }
