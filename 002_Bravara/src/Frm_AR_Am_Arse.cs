@@ -1036,9 +1036,9 @@ namespace Bravara
                 try
                 {
 
-                    DataTable drk = new DataTable();
-                    drk = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
-                    if (drk.Rows.Count > 0)
+                    DataTable dtEx = new DataTable();
+                    dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+                    if (dtEx.Rows.Count > 0)
                     {
                         System.Diagnostics.Process.Start(fileName);
                     }

@@ -416,11 +416,11 @@ namespace Bravara
                 }
                 try
                 {
-                    System.Data.DataTable dtshowcrystal = new System.Data.DataTable();
+                    System.Data.DataTable dtEx = new System.Data.DataTable();
 
-                    dtshowcrystal = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+                    dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
 
-                    if (dtshowcrystal.Rows.Count > 0)
+                    if (dtEx.Rows.Count > 0)
                     {
                         System.Diagnostics.Process.Start(fileName);
                     }

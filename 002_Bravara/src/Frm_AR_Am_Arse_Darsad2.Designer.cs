@@ -2485,9 +2485,9 @@ namespace Bravara {
 				}
 				try
 				{
-					System.Data.DataTable dtce = new System.Data.DataTable();
-					dtce = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
-					if (dtce.Rows.Count > 0)
+					System.Data.DataTable dtEx = new System.Data.DataTable();
+					dtEx = ClsFunction.FunQry(false, " select ShowExcel from  Table_TanZimat_deh where ShowExcel='1' ");
+					if (dtEx.Rows.Count > 0)
 					{
 						Process.Start(filePath);
 					}
