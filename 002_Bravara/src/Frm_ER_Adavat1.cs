@@ -125,9 +125,9 @@ namespace Bravara
             }
 
 
-            DialogResult gh;
-            gh = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-            if (gh != DialogResult.Yes)
+            DialogResult dr;
+            dr = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            if (dr != DialogResult.Yes)
             {
                 TName.Focus();
                 return;
