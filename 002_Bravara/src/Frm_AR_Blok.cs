@@ -175,8 +175,8 @@ namespace Bravara
                   return;
               }
           
-                DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (dg == DialogResult.Yes)
+                DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == DialogResult.Yes)
                 {
                     if (TId.Enabled == true)
                     {
@@ -260,8 +260,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید کد " + TId.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (dg == DialogResult.Yes)
+                DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید کد " + TId.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == DialogResult.Yes)
                 {
                     ClsFunction.FunQry(false, "update Table_AR_Blok set Flag='1' where Id='" + TId.Text.Trim()  + "' and code_dy='" + ClsFunction.code_dy + "'");
                     TId.Enabled = false;
@@ -298,8 +298,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد" + TId.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (dg == DialogResult.Yes)
+                DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد" + TId.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == DialogResult.Yes)
                 {
                     ClsFunction.FunQry(false, "delete from Table_AR_Blok  where Id='" + TId.Text.Trim() + "' and code_dy='" + ClsFunction.code_dy + "'");
                     
@@ -445,8 +445,8 @@ namespace Bravara
                 return;
             }
 
-            DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-            if (dg == DialogResult.Yes)
+            DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            if (dr == DialogResult.Yes)
             {
                 if (TIdsub.Enabled == true)
                 {
@@ -600,8 +600,8 @@ namespace Bravara
                 {
                     if (TBolukName.Text.Trim() != "" || TSharh.Text.Trim() != "" || TSharg.Text.Trim() != "" || TGharb.Text.Trim() != "" || TShomal.Text.Trim() != "" || TJonub.Text.Trim() != "")
                     {
-                        DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, "اطلاعات جدید را ثبت نکرده اید آیا می خواهید از فرم خارج شوید؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                        if (dg != DialogResult.Yes)
+                        DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "اطلاعات جدید را ثبت نکرده اید آیا می خواهید از فرم خارج شوید؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                        if (dr != DialogResult.Yes)
                         {
                             e.Cancel = true;
                             return;
@@ -783,8 +783,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد" + TIdsub.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (dg == DialogResult.Yes)
+                DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, " آیا می خواهید کد" + TIdsub.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == DialogResult.Yes)
                 {
                     ClsFunction.FunQry(false, "delete from Table_AR_ZirBlok  where Id='" + TIdsub.Text.Trim() + "' and CodeBoluk='"+Codeboluk+"' and code_dy='" + ClsFunction.code_dy + "'");
                     Sharh_Save_Delete_zirboluk();
@@ -809,8 +809,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult dg = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید کد " + TIdsub.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (dg == DialogResult.Yes)
+                DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید کد " + TIdsub.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == DialogResult.Yes)
                 {
                     ClsFunction.FunQry(false, "update Table_AR_ZirBlok set Flag='1' where Id='" + TIdsub.Text.Trim() + "' and CodeBoluk='" + Codeboluk + "' and code_dy='" + ClsFunction.code_dy + "'");
                     TIdsub.Enabled = false;
