@@ -70,8 +70,8 @@ namespace Bravara
             {
                 if (flagC == "0")
                 {
-                    System.Windows.Forms.DialogResult t = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                    if (t != System.Windows.Forms.DialogResult.Yes)
+                    System.Windows.Forms.DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    if (dr != System.Windows.Forms.DialogResult.Yes)
                     {
                         CoKA.Focus(); return;
                     }
@@ -136,8 +136,8 @@ namespace Bravara
             {
                 if (flagC == "0")
                 {
-                    System.Windows.Forms.DialogResult t = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                    if (t != System.Windows.Forms.DialogResult.Yes)
+                    System.Windows.Forms.DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    if (dr != System.Windows.Forms.DialogResult.Yes)
                     {
                         CoKA.Focus(); return;
                     }
@@ -203,8 +203,8 @@ namespace Bravara
 
                 if (flagC == "0")
                 {
-                    System.Windows.Forms.DialogResult t = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                    if (t != System.Windows.Forms.DialogResult.Yes)
+                    System.Windows.Forms.DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    if (dr != System.Windows.Forms.DialogResult.Yes)
                     {
                         CoKA.Focus(); return;
                     }
