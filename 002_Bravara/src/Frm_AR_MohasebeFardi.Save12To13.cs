@@ -38,8 +38,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult x1 = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (x1 == System.Windows.Forms.DialogResult.Yes)
+                DialogResult dr = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == System.Windows.Forms.DialogResult.Yes)
                 {
 
                     // Mac is assigned but never read in this method; the stored amount is
@@ -182,8 +182,8 @@ namespace Bravara
             }
             else
             {
-                DialogResult x1 = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (x1 == System.Windows.Forms.DialogResult.Yes)
+                DialogResult dr = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (dr == System.Windows.Forms.DialogResult.Yes)
                 {
 
                     double Mac = ClsFunction.Val(TMabAvarez13.Text);
