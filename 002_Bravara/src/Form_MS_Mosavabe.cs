@@ -310,8 +310,8 @@ namespace Bravara
 				this.DateJs.Focus();
 				return;
 			}
-			DialogResult J = FarsiMessageBox.MsgBox.ShowMessage(DevComponents.DotNetBar.Office2007ColorTable.Blue, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-			if (J != DialogResult.Yes)
+			DialogResult dr = FarsiMessageBox.MsgBox.ShowMessage(DevComponents.DotNetBar.Office2007ColorTable.Blue, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+			if (dr != DialogResult.Yes)
 			{
 				this.DateJs.Focus();
 				return;
