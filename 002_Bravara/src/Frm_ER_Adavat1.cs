@@ -499,9 +499,9 @@ namespace Bravara
             {
                 if (TCodeMelli.Text.Trim() != "" || TName.Text.Trim() != "" || TLastName.Text.Trim() != "" || TNoe.Text.Trim() != "" || TSharh.Text.Trim() != "" || TShomare1.Text.Trim() != "" || TDate.Text.Trim() != "" || CoSukht.SelectedIndex !=-1)
                 {
-                    DialogResult cp;
-                    cp = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "اطلاعات جدید را ثبت نکرده اید آیا می خواهید از فرم خارج شوید؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                    if (cp != DialogResult .Yes)
+                    DialogResult dr;
+                    dr = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "اطلاعات جدید را ثبت نکرده اید آیا می خواهید از فرم خارج شوید؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                    if (dr != DialogResult .Yes)
                     {
                         e.Cancel = true;
                         return;
@@ -547,9 +547,9 @@ namespace Bravara
                 FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "کد  " + TId.Text.Trim() + " توسط کاربر دیگری باز شده است ", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                 return;
             }
-            DialogResult cp;
-            cp = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "آیا می خواهید کد " + TId.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-            if (cp != DialogResult.Yes)
+            DialogResult dr;
+            dr = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, "آیا می خواهید کد " + TId.Text.Trim() + "اصلاح شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            if (dr != DialogResult.Yes)
             {
                 return;
             }
@@ -591,9 +591,9 @@ namespace Bravara
                 return;
             }
 
-            DialogResult cp;
-            cp = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, " آیا می خواهید کد" + TId.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-            if (cp != DialogResult.Yes)
+            DialogResult dr;
+            dr = FarsiMessageBox.MsgBox.ShowMessage((int)FarsiMessageBox.MsgBox.Buttons.OK, " آیا می خواهید کد" + TId.Text.Trim() + "حذف شود؟ ", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+            if (dr != DialogResult.Yes)
             {
                 TLastName.Focus();
                 return;
