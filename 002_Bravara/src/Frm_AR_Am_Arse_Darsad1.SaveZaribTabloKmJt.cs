@@ -88,9 +88,9 @@ namespace Bravara
             // proceeds without a prompt.
             if (this.flagC == "0")
             {
-                DialogResult ren;
-                ren = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (!(ren == DialogResult.Yes))
+                DialogResult dr;
+                dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (!(dr == DialogResult.Yes))
                 {
                     CoKA.Focus();
                     return;
@@ -198,9 +198,9 @@ namespace Bravara
             }
             if (this.flagC == "0")
             {
-                DialogResult ren;
-                ren = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (!(ren == DialogResult.Yes))
+                DialogResult dr;
+                dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (!(dr == DialogResult.Yes))
                 {
                     CoKA.Focus();
                     return;
@@ -296,9 +296,9 @@ namespace Bravara
 
             if (this.flagC == "0")
             {
-                DialogResult ren;
-                ren = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-                if (!(ren == DialogResult.Yes))
+                DialogResult dr;
+                dr = FarsiMessageBox.MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", System.Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
+                if (!(dr == DialogResult.Yes))
                 {
                     CoKA.Focus();
                     return;
