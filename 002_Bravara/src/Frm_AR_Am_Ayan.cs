@@ -315,9 +315,9 @@ namespace Bravara
                     }
                     if (TDateEtebar.Text.Trim() != "")
                     {
-                        int hh;
-                        hh = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TdateEjra.Text)));
-                        if (hh < 0 || hh == 0)
+                        int compareResult;
+                        compareResult = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TdateEjra.Text)));
+                        if (compareResult < 0 || compareResult == 0)
                         {
                             FarsiMessageBox.MsgBox.ShowMessage(0, "تاریخ اعتبار باید بزرگتر از تاریخ اجرا باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                             TDateEtebar.Focus();
@@ -351,9 +351,9 @@ namespace Bravara
                     }
                     if (TDateEtebar.Text.Trim() != "")
                     {
-                        int hh;
-                        hh = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TdateEjra.Text)));
-                        if (hh < 0 || hh == 0)
+                        int compareResult;
+                        compareResult = DateTime.Compare(Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TDateEtebar.Text)), Convert.ToDateTime(ClsFunction.ShamsiTomiladi(TdateEjra.Text)));
+                        if (compareResult < 0 || compareResult == 0)
                         {
                             FarsiMessageBox.MsgBox.ShowMessage(0, "تاریخ اعتبار باید بزرگتر از تاریخ اجرا باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
                             TDateEtebar.Focus();
