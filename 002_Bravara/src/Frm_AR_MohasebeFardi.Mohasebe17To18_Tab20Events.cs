@@ -550,12 +550,12 @@ namespace Bravara
                     e.Handled = true;
                 if (TMasahatK20.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
-                int y = TMasahatK20.Text.Trim().IndexOf(".");
-                string s = "";
+                int dotIndex = TMasahatK20.Text.Trim().IndexOf(".");
+                string decimals = "";
                 try
                 {
-                    if (y > -1)
-                        s = TMasahatK20.Text.Trim().Substring(y + 1, TMasahatK20.Text.Trim().Length - y - 1);
+                    if (dotIndex > -1)
+                        decimals = TMasahatK20.Text.Trim().Substring(dotIndex + 1, TMasahatK20.Text.Trim().Length - dotIndex - 1);
                 }
                 catch
                 {
@@ -563,7 +563,7 @@ namespace Bravara
                 }
                 // Once two digits follow the point, further keys are refused. For example, "12.34"
                 // accepts no more digits.
-                if (e.KeyChar.ToString() != "\b" & s.Length > 1)
+                if (e.KeyChar.ToString() != "\b" & decimals.Length > 1)
                     e.Handled = true;
             }
         }
@@ -591,18 +591,18 @@ namespace Bravara
                     e.Handled = true;
                 if (TArzeMabar20.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
-                int y = TArzeMabar20.Text.Trim().IndexOf(".");
-                string s = "";
+                int dotIndex = TArzeMabar20.Text.Trim().IndexOf(".");
+                string decimals = "";
                 try
                 {
-                    if (y > -1)
-                        s = TArzeMabar20.Text.Trim().Substring(y + 1, TArzeMabar20.Text.Trim().Length - y - 1);
+                    if (dotIndex > -1)
+                        decimals = TArzeMabar20.Text.Trim().Substring(dotIndex + 1, TArzeMabar20.Text.Trim().Length - dotIndex - 1);
                 }
                 catch
                 {
 
                 }
-                if (e.KeyChar.ToString() != "\b" & s.Length > 1)
+                if (e.KeyChar.ToString() != "\b" & decimals.Length > 1)
                     e.Handled = true;
             }
         }
