@@ -1023,10 +1023,10 @@ namespace Bravara
                         TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1);
                     else
                     {
-                        int h = TMizanMalekiat.Text.IndexOf('.');
-                        if (h == 0)
+                        int dotIndex = TMizanMalekiat.Text.IndexOf('.');
+                        if (dotIndex == 0)
                             TMizanMalekiat.Text = "0." + TMizanMalekiat.Text.Substring(1, 1);
-                        if (h == 1)
+                        if (dotIndex == 1)
                             TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1);
                     }
                 }
@@ -1037,8 +1037,8 @@ namespace Bravara
                         TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1) + TMizanMalekiat.Text.Substring(2, 1);
                     else
                     {
-                        int h = TMizanMalekiat.Text.IndexOf('.');
-                        if (h == 2)
+                        int dotIndex = TMizanMalekiat.Text.IndexOf('.');
+                        if (dotIndex == 2)
                             TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1);
                     }
                 }
@@ -1049,10 +1049,10 @@ namespace Bravara
                         TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1) + TMizanMalekiat.Text.Substring(2, 1);
                     else
                     {
-                        int h = TMizanMalekiat.Text.IndexOf('.');
-                        if (h == 2)
+                        int dotIndex = TMizanMalekiat.Text.IndexOf('.');
+                        if (dotIndex == 2)
                             TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1) + TMizanMalekiat.Text.Substring(3, 1);
-                        if (h == 3)
+                        if (dotIndex == 3)
                             TMizanMalekiat.Text = TMizanMalekiat.Text.Substring(0, 1) + "." + TMizanMalekiat.Text.Substring(1, 1) + TMizanMalekiat.Text.Substring(2, 1);
                     }
                 }
