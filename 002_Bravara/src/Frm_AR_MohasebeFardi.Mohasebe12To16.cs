@@ -36,14 +36,14 @@ namespace Bravara
             if (ClsFunction.Val(TArzeMabar3.Text.Remove(TArzeMabar3.SelectionStart, TArzeMabar3.SelectionLength).Insert(TArzeMabar3.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             // Only one decimal point is allowed.
             if (TArzeMabar3.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
-            int s = TArzeMabar3.Text.Trim().IndexOf(".");
-            string P = "";
-            // P holds the digits after the point, or stays empty when there is none.
-            try { if (s > -1) P = TArzeMabar3.Text.Trim().Substring(s + 1, TArzeMabar3.Text.Trim().Length - s - 1); }
+            int dotIndex = TArzeMabar3.Text.Trim().IndexOf(".");
+            string decimals = "";
+            // decimals holds the digits after the point, or stays empty when there is none.
+            try { if (dotIndex > -1) decimals = TArzeMabar3.Text.Trim().Substring(dotIndex + 1, TArzeMabar3.Text.Trim().Length - dotIndex - 1); }
             catch { }
             // Once two decimal digits exist, only backspace is accepted, so the value keeps at
             // most two decimals.
-            if (e.KeyChar.ToString() != "\b" & P.Length > 1) e.Handled = true;
+            if (e.KeyChar.ToString() != "\b" & decimals.Length > 1) e.Handled = true;
         }
         private void TMasahatK2_KeyPress(object sender, KeyPressEventArgs e)
         {
@@ -66,11 +66,11 @@ namespace Bravara
             }
             if (ClsFunction.Val(TMasahatK2.Text.Remove(TMasahatK2.SelectionStart, TMasahatK2.SelectionLength).Insert(TMasahatK2.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TMasahatK2.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
-            int s = TMasahatK2.Text.Trim().IndexOf(".");
-            string P = "";
-            try { if (s > -1) P = TMasahatK2.Text.Trim().Substring(s + 1, TMasahatK2.Text.Trim().Length - s - 1); }
+            int dotIndex = TMasahatK2.Text.Trim().IndexOf(".");
+            string decimals = "";
+            try { if (dotIndex > -1) decimals = TMasahatK2.Text.Trim().Substring(dotIndex + 1, TMasahatK2.Text.Trim().Length - dotIndex - 1); }
             catch { }
-            if (e.KeyChar.ToString() != "\b" & P.Length > 1) e.Handled = true;
+            if (e.KeyChar.ToString() != "\b" & decimals.Length > 1) e.Handled = true;
         }
         private void TArzeMabar2_KeyPress(object sender, KeyPressEventArgs e)
         {
@@ -93,14 +93,14 @@ namespace Bravara
             }
             if (ClsFunction.Val(TArzeMabar2.Text.Remove(TArzeMabar2.SelectionStart, TArzeMabar2.SelectionLength).Insert(TArzeMabar2.SelectionStart, e.KeyChar.ToString()).Trim()) > 1000000) e.Handled = true;
             if (TArzeMabar2.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".") e.Handled = true;
-            int s = TArzeMabar2.Text.Trim().IndexOf(".");
-            string P = "";
+            int dotIndex = TArzeMabar2.Text.Trim().IndexOf(".");
+            string decimals = "";
             try
             {
-                if (s > -1) P = TArzeMabar2.Text.Trim().Substring(s + 1, TArzeMabar2.Text.Trim().Length - s - 1);
+                if (dotIndex > -1) decimals = TArzeMabar2.Text.Trim().Substring(dotIndex + 1, TArzeMabar2.Text.Trim().Length - dotIndex - 1);
             }
             catch { }
-            if (e.KeyChar.ToString() != "\b" & P.Length > 1) e.Handled = true;
+            if (e.KeyChar.ToString() != "\b" & decimals.Length > 1) e.Handled = true;
         }
 
         private void TDarsadAzaf_KeyPress(object sender, KeyPressEventArgs e)
