@@ -43,12 +43,12 @@ namespace Bravara
             }
             // The position of the point decides how many decimals fit. With no point, or a point
             // at index 0 or 3 (as in "100."), no decimal limit applies here.
-            int num = TDT16.Text.Trim().IndexOf(".");
+            int NoghtaLocation = TDT16.Text.Trim().IndexOf(".");
             // A point at index 2 ("12.") allows a length of up to 6, so "12.345" (three decimals)
             // is accepted and a fourth digit is rejected. A point at index 1 ("5.") allows a
             // length of up to 4, so "5.12" (two decimals) is the limit. Backspace is exempt so a
             // full box can still be shortened.
-            if (e.KeyChar.ToString() != "\b" && (((TDT16.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT16.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            if (e.KeyChar.ToString() != "\b" && (((TDT16.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT16.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -78,8 +78,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT17.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT17.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT17.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT17.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT17.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT17.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -109,8 +109,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT18.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT18.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT18.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT18.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT18.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT18.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -140,8 +140,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT19.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT19.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT19.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT19.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT19.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT19.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -171,8 +171,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT21.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT21.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT21.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT21.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT21.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT21.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -202,8 +202,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT22.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT22.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT22.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT22.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT22.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT22.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }
@@ -233,8 +233,8 @@ namespace Bravara
             {
                 e.Handled = true;
             }
-            int num = TDT23.Text.Trim().IndexOf(".");
-            if (e.KeyChar.ToString() != "\b" && (((TDT23.Text.Trim() + e.KeyChar).Length > num + 4 && num == 2) | ((TDT23.Text.Trim() + e.KeyChar).Length > num + 3 && num == 1)))
+            int NoghtaLocation = TDT23.Text.Trim().IndexOf(".");
+            if (e.KeyChar.ToString() != "\b" && (((TDT23.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4 && NoghtaLocation == 2) | ((TDT23.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3 && NoghtaLocation == 1)))
             {
                 e.Handled = true;
             }

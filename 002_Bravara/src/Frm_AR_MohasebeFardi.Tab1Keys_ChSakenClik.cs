@@ -309,12 +309,12 @@ namespace Bravara
 				if ((TDT2.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == "."))
 					e.Handled = true;
 
-				// r is the position of the existing decimal point, or -1 when there is none.
-				int r = TDT2.Text.Trim().IndexOf(".");
+				// NoghtaLocation is the position of the existing decimal point, or -1 when there is none.
+				int NoghtaLocation = TDT2.Text.Trim().IndexOf(".");
 				// Caps the length after the point: with two digits before it ("12.") at most three
 				// more characters, with one digit ("5.") at most two. Backspace is always let
 				// through.
-				if ((e.KeyChar.ToString() != "\b") & ((((TDT2.Text.Trim() + e.KeyChar).Length > r + 4) & r == 2) | (((TDT2.Text.Trim() + e.KeyChar).Length > r + 3) & r == 1)))
+				if ((e.KeyChar.ToString() != "\b") & ((((TDT2.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 4) & NoghtaLocation == 2) | (((TDT2.Text.Trim() + e.KeyChar).Length > NoghtaLocation + 3) & NoghtaLocation == 1)))
 					e.Handled = true;
 			}
 		}
