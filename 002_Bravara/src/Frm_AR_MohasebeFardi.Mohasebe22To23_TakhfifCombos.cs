@@ -17,8 +17,8 @@ namespace Bravara
         /// </summary>
         private void TimeOr_KeyPress(object sender, KeyPressEventArgs e)
         {
-            int num;
-            string str;
+            int dotIndex;
+            string decimals;
             if (TimeOr.Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
@@ -46,17 +46,17 @@ namespace Bravara
                 // Counts the digits already after the point. Once there are two, every key but
                 // backspace is refused wherever the caret is, so "12.34" followed by "5" is
                 // blocked.
-                num = TimeOr.Text.Trim().IndexOf(".");
-                str = "";
+                dotIndex = TimeOr.Text.Trim().IndexOf(".");
+                decimals = "";
                 try
                 {
-                    if (num > -1)
-                        str = TimeOr.Text.Trim().Substring(num + 1, TimeOr.Text.Trim().Length - num - 1);
+                    if (dotIndex > -1)
+                        decimals = TimeOr.Text.Trim().Substring(dotIndex + 1, TimeOr.Text.Trim().Length - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" & str.Length > 1)
+                if (e.KeyChar.ToString() != "\b" & decimals.Length > 1)
                     e.Handled = true;
             }
         }
@@ -499,8 +499,8 @@ namespace Bravara
         /// </summary>
         private void Time22_KeyPress(object sender, KeyPressEventArgs e)
         {
-            int num;
-            string str;
+            int dotIndex;
+            string decimals;
             if (Time22.Text.Trim().Length > 6 & e.KeyChar.ToString() != "\b")
             {
                 e.Handled = true;
@@ -521,17 +521,17 @@ namespace Bravara
                     e.Handled = true;
                 if (Time22.Text.Trim().IndexOf(".") > -1 & e.KeyChar.ToString() == ".")
                     e.Handled = true;
-                num = Time22.Text.Trim().IndexOf(".");
-                str = "";
+                dotIndex = Time22.Text.Trim().IndexOf(".");
+                decimals = "";
                 try
                 {
-                    if (num > -1)
-                        str = Time22.Text.Trim().Substring(num + 1, Time22.Text.Trim().Length - num - 1);
+                    if (dotIndex > -1)
+                        decimals = Time22.Text.Trim().Substring(dotIndex + 1, Time22.Text.Trim().Length - dotIndex - 1);
                 }
                 catch
                 {
                 }
-                if (e.KeyChar.ToString() != "\b" & str.Length > 1)
+                if (e.KeyChar.ToString() != "\b" & decimals.Length > 1)
                     e.Handled = true;
             }
         }
