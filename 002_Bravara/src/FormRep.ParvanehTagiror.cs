@@ -35,7 +35,7 @@ namespace Bravara
                 da.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da.SelectCommand.Parameters.AddWithValue("@Id", Id);
             // Every permit table is filtered by both code_dy and id, because an id on its own does
             // not identify a permit across villages.
@@ -46,7 +46,7 @@ namespace Bravara
                   dae.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane2 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
            else
                 dae.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane2 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            dae.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dae.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dae.SelectCommand.Parameters.AddWithValue("@Id", Id);
             dae.Fill(ds1.Tables["H_Table_Parvane2"]);
 
@@ -56,7 +56,7 @@ namespace Bravara
                 dad.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane3 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 dad.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane3 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            dad.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dad.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dad.SelectCommand.Parameters.AddWithValue("@Id", Id);
             dad.Fill(ds1.Tables["H_Table_Parvane3"]);
 
@@ -64,7 +64,7 @@ namespace Bravara
                 da8.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane4 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da8.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane4 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da8.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da8.Fill(ds1.Tables["H_Table_Parvane4"]);
             
@@ -73,7 +73,7 @@ namespace Bravara
                 dat.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane5 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 dat.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane5 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            dat.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dat.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dat.SelectCommand.Parameters.AddWithValue("@Id", Id);
             dat.Fill(ds1.Tables["H_Table_Parvane5"]);
 
@@ -82,7 +82,7 @@ namespace Bravara
                 daf.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane6 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 daf.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane6 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            daf.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            daf.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             daf.SelectCommand.Parameters.AddWithValue("@Id", Id);
             daf.Fill(ds1.Tables["H_Table_Parvane6"]);
 
@@ -91,7 +91,7 @@ namespace Bravara
                  daim.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane7 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 daim.SelectCommand = new SqlCommand(@"select * from H_Table_Parvane7 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            daim.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            daim.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             daim.SelectCommand.Parameters.AddWithValue("@Id", Id);
             daim.Fill(ds1.Tables["H_Table_Parvane7"]);
 
@@ -101,7 +101,7 @@ namespace Bravara
             // The QR code encodes the link to the online copy of this permit (Noe=4, the village
             // code and the Id), so it is tied to the permit and not to the print copy type.
             var barcodeBitmap = barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=4&code_dy=" +
-                ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+                ClsFunction.code_dy.Trim() + "&Id=" + Id);
             var barcodeBitmap2 = new Bitmap(barcodeBitmap);
             // The bitmap goes through a file under the working directory's Temporary folder
             // because the report reads the image as bytes from a table. If that folder is missing,
@@ -204,7 +204,7 @@ namespace Bravara
             // The selection formula repeats the code_dy and id filter inside the report. Id is
             // inserted unquoted, so it must be numeric text or the formula fails.
             re1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" +
-                ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+                ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
             re1.SetParameterValue("name_os", Classfrm.OstanName);
             re1.SetParameterValue("nameb", Classfrm.BakhshName );

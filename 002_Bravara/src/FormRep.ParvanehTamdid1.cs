@@ -45,7 +45,7 @@ namespace Bravara
                 Da.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 Da.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            Da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da.SelectCommand.Parameters.AddWithValue("@id", Id);
             // Each Fill target name must match a table defined in DataSetParvane; the report binds
             // to these tables by name.
@@ -55,7 +55,7 @@ namespace Bravara
                 DaTable2.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable2.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable2.SelectCommand.Parameters.AddWithValue("@id", Id);
 
 
@@ -65,7 +65,7 @@ namespace Bravara
                 DaTable3.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable3.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable3.SelectCommand.Parameters.AddWithValue("@id", Id);
             DaTable3.Fill(ds.Tables["H_Table_Parvane3"]);
             SqlDataAdapter DaTable4 = new SqlDataAdapter();
@@ -73,7 +73,7 @@ namespace Bravara
                 DaTable4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable4.SelectCommand.Parameters.AddWithValue("@id", Id);
             DaTable4.Fill(ds.Tables["H_Table_Parvane4"]);
             SqlDataAdapter DaTable5 = new SqlDataAdapter();
@@ -82,7 +82,7 @@ namespace Bravara
                 DaTable5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable5.SelectCommand.Parameters.AddWithValue("@id", Id);
             // H_Table_Parvane5 is the table whose first row's Ersal flag decides later whether the
             // permit was sent. If this query returns no rows, Rows[0] in the signer block throws
@@ -94,7 +94,7 @@ namespace Bravara
                 DaTable6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable6.SelectCommand.Parameters.AddWithValue("@id", Id);
 
 
@@ -104,7 +104,7 @@ namespace Bravara
                 DaTable7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DaTable7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DaTable7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DaTable7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DaTable7.SelectCommand.Parameters.AddWithValue("@id", Id);
 
 
@@ -114,7 +114,7 @@ namespace Bravara
             barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE;
             // The QR code encodes the online verification URL for this code_dy and Id, so the
             // printed certificate can be checked against the server copy.
-            Bitmap bmp = (Bitmap)barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            Bitmap bmp = (Bitmap)barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=5&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
             Bitmap newImage = new Bitmap((Image)bmp);
             // The bitmap goes through a file under the working directory's Temporary folder only
             // to get its bytes. The folder must exist. A Save failure is not caught here; a
@@ -277,7 +277,7 @@ namespace Bravara
 
             // Id is concatenated unquoted into the Crystal formula, so it must be numeric text, or
             // the formula fails when the report runs.
-            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             rep.SetParameterValue("name_os", Classfrm.OstanName);
             rep.SetParameterValue("nameb", Classfrm.BakhshName);
             rep.SetParameterValue("namedy", Classfrm.DehyariName);

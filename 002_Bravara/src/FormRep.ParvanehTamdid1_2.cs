@@ -114,7 +114,7 @@ namespace Bravara
 
             // The QR encodes a link to the online copy of this permit, keyed by the trimmed
             // village code and the permit id, so the printed code leads back to the same record.
-            var d = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=6&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            var d = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=6&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
             var img = new System.Drawing.Bitmap((Image)d);
             // The bitmap goes through a file in the Temporary folder under the working directory
             // and is read back as bytes for the database. If that folder is missing, the save
@@ -222,7 +222,7 @@ namespace Bravara
 
             // This repeats the SQL filter inside the report. Id is inserted unquoted as a number,
             // so a non-numeric id breaks the formula.
-            rpt.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            rpt.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             rpt.SetParameterValue("name_os", Classfrm.OstanName);
             rpt.SetParameterValue("nameb", Classfrm.BakhshName);
             rpt.SetParameterValue("namedy", Classfrm.DehyariName);

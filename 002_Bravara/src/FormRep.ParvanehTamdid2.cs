@@ -53,7 +53,7 @@ namespace Bravara
                     H_Table_ParvaneSave.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ",ClsFunction.ConEnternet);
                 else
                     H_Table_ParvaneSave.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_ParvaneSave.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_ParvaneSave.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 // A null Id is sent as an empty string rather than DBNull, so the query runs and
                 // simply matches no row.
                 H_Table_ParvaneSave.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
@@ -64,7 +64,7 @@ namespace Bravara
                     H_Table_Parvane2Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane2Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane2Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane2Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane2Save.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane2Save.Fill(ParvaneSave.Tables["H_Table_Parvane2"]);
@@ -74,7 +74,7 @@ namespace Bravara
                     H_Table_Parvane3Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane3Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane3Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane3Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane3Save.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane3Save.Fill(ParvaneSave.Tables["H_Table_Parvane3"]);
@@ -85,7 +85,7 @@ namespace Bravara
                     H_Table_Parvane4Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane4Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane4Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane4Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane4Save.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane4Save.Fill(ParvaneSave.Tables["H_Table_Parvane4"]);
@@ -95,7 +95,7 @@ namespace Bravara
                     H_Table_Parvane5Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane5Save.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane5Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane5Save.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane5Save.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane5Save.Fill(ParvaneSave.Tables["H_Table_Parvane5"]);
@@ -106,7 +106,7 @@ namespace Bravara
                     H_Table_Parvane6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane6.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane6.Fill(ParvaneSave.Tables["H_Table_Parvane6"]);
@@ -116,7 +116,7 @@ namespace Bravara
                     H_Table_Parvane7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
                 else
                     H_Table_Parvane7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-                H_Table_Parvane7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+                H_Table_Parvane7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
                 H_Table_Parvane7.SelectCommand.Parameters.AddWithValue("@id", Id ?? "");
 
                 H_Table_Parvane7.Fill(ParvaneSave.Tables["H_Table_Parvane7"]);
@@ -128,7 +128,7 @@ namespace Bravara
                 // The QR code encodes the verification page address with this village code and Id.
                 // A reader of the printed code can only open the matching permit if both values
                 // are present in the query string.
-                Image image2 = heavyDutyWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=7&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+                Image image2 = heavyDutyWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=7&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
                 Bitmap bitmap2 = new Bitmap(image2);
                 // The Temporary folder under the current directory must already exist. Save sits
                 // outside the try, so a missing folder throws instead of returning. Every print
@@ -282,7 +282,7 @@ namespace Bravara
                 calriro.rep_set.seting(report);
                 // Id is placed in the formula without quotes, so it must be numeric text. An empty
                 // Id leaves the formula ending in "=", and Crystal Reports rejects that formula.
-                report.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+                report.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
                 report.SetParameterValue("name_os", Classfrm.OstanName);
                 report.SetParameterValue("nameb", Classfrm.BakhshName);

@@ -38,7 +38,7 @@ namespace Bravara
             }
             // Permit rows are keyed by village code plus Id. The code is trimmed so that padding
             // does not stop the match.
-            Da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da.Fill(ds.Tables["H_Table_Parvane"]);
 
@@ -51,7 +51,7 @@ namespace Bravara
             {
                 Da7.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da7.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da7.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -64,7 +64,7 @@ namespace Bravara
             {
                 Da8.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da8.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da8.Fill(ds.Tables["H_Table_Parvane3"]);
 
@@ -77,7 +77,7 @@ namespace Bravara
             {
                 Da9.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da9.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da9.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -90,7 +90,7 @@ namespace Bravara
             {
                 Da10.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da10.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da10.Fill(ds.Tables["H_Table_Parvane5"]);
 
@@ -103,7 +103,7 @@ namespace Bravara
             {
                 Da11.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da11.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da11.Fill(ds.Tables["H_Table_Parvane6"]);
 
@@ -116,7 +116,7 @@ namespace Bravara
             {
                 Da12.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
             }
-            Da12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            Da12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             Da12.SelectCommand.Parameters.AddWithValue("@Id", Id);
             Da12.Fill(ds.Tables["H_Table_Parvane7"]);
 
@@ -127,7 +127,7 @@ namespace Bravara
             // The QR encodes a lookup URL built from the village code and the permit Id. This lets
             // a printed certificate be checked against the record. Noe=8 is passed as a fixed
             // value.
-            var image = BarcodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=8&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id + "");
+            var image = BarcodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=8&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id + "");
             Bitmap qrcode = new Bitmap(image);
             // The Temporary folder under the current directory must exist. Save runs outside the
             // try below, so a missing folder throws here rather than returning quietly.
@@ -217,7 +217,7 @@ namespace Bravara
             calriro.rep_set.seting(r1);
             // The selection formula repeats the SQL filter inside the report. Id is put in without
             // quotes, so it must be numeric or the formula fails.
-            r1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
+            r1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
             r1.SetParameterValue("name_os", Bravara.Classfrm.OstanName);
             r1.SetParameterValue("nameb", Classfrm.BakhshName);
             r1.SetParameterValue("namedy", Classfrm.DehyariName);

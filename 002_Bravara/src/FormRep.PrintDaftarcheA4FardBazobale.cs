@@ -74,7 +74,7 @@ namespace Bravara
                 DA.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
             // code_dy is trimmed here and in the selection formula below, so both filters compare
             // the same text.
-            DA.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane"]);
@@ -87,7 +87,7 @@ namespace Bravara
                 DA11.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA11.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA11.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA11.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane2"]);
@@ -99,7 +99,7 @@ namespace Bravara
                 DA12.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA12.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA12.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA12.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane3"]);
@@ -111,7 +111,7 @@ namespace Bravara
                 DA13.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA13.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA13.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA13.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane4"]);
@@ -123,7 +123,7 @@ namespace Bravara
                 DA14.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA14.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA14.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA14.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA14.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA14.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane5"]);
@@ -135,7 +135,7 @@ namespace Bravara
                 DA15.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA15.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA15.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA15.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA15.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA15.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane6"]);
@@ -147,7 +147,7 @@ namespace Bravara
                 DA16.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 DA16.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            DA16.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            DA16.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             DA16.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             DA16.Fill(DataSetPrsolParvaneold.Tables["H_Table_Parvane7"]);
@@ -157,7 +157,7 @@ namespace Bravara
             calriro.rep_set.seting(RepParvaneD);
             // The report filters its records again with the same code_dy and Id. Id is inserted
             // unquoted, so it must be numeric text.
-            RepParvaneD.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            RepParvaneD.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
             RepParvaneD.SetParameterValue("name_b", Classfrm.BakhshName);
             RepParvaneD.SetParameterValue("name_dy", Classfrm.DehyariName);

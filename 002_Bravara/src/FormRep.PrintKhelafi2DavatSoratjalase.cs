@@ -35,7 +35,7 @@ namespace Bravara
                 da1.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da1.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da1.SelectCommand.Parameters.AddWithValue("@Id", Id);
 
             // Each fill goes into the table name the Crystal report expects in DataSetParvane, so
@@ -48,7 +48,7 @@ namespace Bravara
                 da8.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da8.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da8.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da8.Fill(ds.Tables["H_Table_Parvane2"]);
             da9 = new SqlDataAdapter();
@@ -56,7 +56,7 @@ namespace Bravara
                 da9.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da9.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da9.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da9.Fill(ds.Tables["H_Table_Parvane3"]);
             da10 = new SqlDataAdapter();
@@ -64,7 +64,7 @@ namespace Bravara
                 da10.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da10.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da10.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da10.Fill(ds.Tables["H_Table_Parvane4"]);
             da11 = new SqlDataAdapter();
@@ -72,7 +72,7 @@ namespace Bravara
                 da11.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da11.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da11.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da11.Fill(ds.Tables["H_Table_Parvane5"]);
             da12 = new SqlDataAdapter();
@@ -80,7 +80,7 @@ namespace Bravara
                 da12.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da12.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da12.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da12.Fill(ds.Tables["H_Table_Parvane6"]);
             da13 = new SqlDataAdapter();
@@ -88,14 +88,14 @@ namespace Bravara
                 da13.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@Id ", ClsFunction.ConEnternet);
             else
                 da13.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@Id ", ClsFunction.con);
-            da13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da13.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da13.Fill(ds.Tables["H_Table_Parvane7"]);
 
             ZXing.BarcodeWriter writer = new ZXing.BarcodeWriter() { Format = ZXing.BarcodeFormat.QR_CODE, };
             // The QR payload is a verification URL built from the current code_dy and the permit
             // Id, so the printed code resolves to this one certificate.
-            var bitmap = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=3&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            var bitmap = writer.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=3&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
             System.Drawing.Bitmap drawBitmap = new System.Drawing.Bitmap(bitmap);
             // The QR image goes through a file under the working directory's Temporary folder and
             // is read back as bytes for the database. The folder must already exist, and every
@@ -193,7 +193,7 @@ namespace Bravara
             calriro.rep_set.seting(khalafiorReport);
             // The selection formula inserts Id without quotes, so Id must be numeric text or the
             // formula fails.
-            khalafiorReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            khalafiorReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             khalafiorReport.SetParameterValue("name_os", Classfrm.OstanName);
             khalafiorReport.SetParameterValue("nameb", Classfrm.BakhshName);
             khalafiorReport.SetParameterValue("namedy", Classfrm.DehyariName);
@@ -295,7 +295,7 @@ namespace Bravara
                 da1.SelectCommand = new SqlCommand("select * from H_Table_Jalase where code_dy=@code_dy and Id=@Id", ClsFunction.ConEnternet);
             else
                 da1.SelectCommand = new SqlCommand("select * from H_Table_Jalase where code_dy=@code_dy and Id=@Id", ClsFunction.con);
-            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da1.SelectCommand.Parameters.AddWithValue("@Id", Id.ToString());
             da1.Fill(ds.Tables["H_Table_Jalase"]);
 
@@ -304,7 +304,7 @@ namespace Bravara
                 da_Madoein.SelectCommand = new SqlCommand("select * from H_Table_JalaseMadoein where code_dy=@code_dy and IdJ =@Id ", ClsFunction.ConEnternet);
             else
                 da_Madoein.SelectCommand = new SqlCommand("select * from H_Table_JalaseMadoein where code_dy=@code_dy and IdJ =@Id ", ClsFunction.con);
-            da_Madoein.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da_Madoein.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da_Madoein.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da_Madoein.Fill(ds.Tables["H_Table_JalaseMadoein"]);
 
@@ -313,7 +313,7 @@ namespace Bravara
                 da_MBahs.SelectCommand = new SqlCommand("select * from H_Table_JalaseMBahs where code_dy=@code_dy and IdJ =@Id ", ClsFunction.ConEnternet);
             else
                 da_MBahs.SelectCommand = new SqlCommand("select * from H_Table_JalaseMBahs where code_dy=@code_dy and IdJ =@Id ", ClsFunction.con);
-            da_MBahs.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da_MBahs.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da_MBahs.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da_MBahs.Fill(ds.Tables["H_Table_JalaseMBahs"]);
 
@@ -322,7 +322,7 @@ namespace Bravara
                 da_MMosavabe.SelectCommand = new SqlCommand("select * from H_Table_JalaseMMosavabe where code_dy=@code_dy and IdJ =@Id ", ClsFunction.ConEnternet);
             else
                 da_MMosavabe.SelectCommand = new SqlCommand("select * from H_Table_JalaseMMosavabe where code_dy=@code_dy and IdJ =@Id ", ClsFunction.con);
-            da_MMosavabe.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da_MMosavabe.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da_MMosavabe.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da_MMosavabe.Fill(ds.Tables["H_Table_JalaseMMosavabe"]);
 
@@ -331,7 +331,7 @@ namespace Bravara
                 da_DastorKar.SelectCommand = new SqlCommand("select * from H_Table_JalaseDastorKar where code_dy=@code_dy and IdJ =@Id ", ClsFunction.ConEnternet);
             else
                 da_DastorKar.SelectCommand = new SqlCommand("select * from H_Table_JalaseDastorKar where code_dy=@code_dy and IdJ =@Id ", ClsFunction.con);
-            da_DastorKar.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da_DastorKar.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da_DastorKar.SelectCommand.Parameters.AddWithValue("@Id", Id);
             da_DastorKar.Fill(ds.Tables["H_Table_JalaseDastorKar"]);
 
@@ -339,7 +339,7 @@ namespace Bravara
             calriro.rep_set.seting(SJReport);
             // Id goes through ClsFunction.Val here, unlike the permit report, so the formula
             // receives a number even for non-numeric text.
-            SJReport.RecordSelectionFormula = "{H_Table_Jalase.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Jalase.Id}=" + ClsFunction.Val(Id).ToString() + "   ";
+            SJReport.RecordSelectionFormula = "{H_Table_Jalase.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Jalase.Id}=" + ClsFunction.Val(Id).ToString() + "   ";
             SJReport.SetParameterValue("Name_dy", Classfrm.DehyariName);
             SJReport.SetParameterValue("Ostan", Classfrm.OstanName);
             SJReport.SetParameterValue("Sharestan", Classfrm.ShahrestanName);

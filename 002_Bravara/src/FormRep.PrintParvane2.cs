@@ -105,7 +105,7 @@ namespace Bravara
             {
                 // The QR payload is the online report URL for this village code and permit Id, so
                 // the printed copy links to the web version.
-                System.Drawing.Bitmap map = barcodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+                System.Drawing.Bitmap map = barcodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
                 Bitmap JPGimage = new Bitmap(map);
                 // The image is written to a fixed file under the working directory and then read
                 // back as bytes. Two prints at once from the same directory would overwrite each
@@ -208,7 +208,7 @@ namespace Bravara
             calriro.rep_set.seting(t);
             // The selection formula puts Id in unquoted, so Id must be numeric here. code_dy is
             // quoted and trimmed, to match the parameter used in the SQL filters.
-            t.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            t.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
             t.SetParameterValue("name_os", Classfrm.OstanName);
             t.SetParameterValue("nameb", Classfrm.BakhshName);
@@ -275,7 +275,7 @@ namespace Bravara
         /// </summary>
         private static void AddParvaneParameters(System.Data.SqlClient.SqlCommand command, string id)
         {
-            command.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            command.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             command.Parameters.AddWithValue("@Id", (object)id ?? DBNull.Value);
         }
 

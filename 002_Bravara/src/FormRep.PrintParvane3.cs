@@ -93,7 +93,7 @@ namespace Bravara
             ada7.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
             ada7.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada7.SelectCommand.Parameters.AddWithValue("@id", Id);
             // The match is on both code_dy and id, so an id from another village returns no rows.
             ada7.Fill(set.Tables["H_Table_Parvane"]);
@@ -103,7 +103,7 @@ namespace Bravara
                 ada8.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada8.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada8.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada8.Fill(set.Tables["H_Table_Parvane2"]);
 
@@ -112,7 +112,7 @@ namespace Bravara
                 ada9.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada9.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada9.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada9.Fill(set.Tables["H_Table_Parvane3"]);
 
@@ -121,7 +121,7 @@ namespace Bravara
                 ada10.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada10.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada10.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada10.Fill(set.Tables["H_Table_Parvane4"]);
             // The same code_dy and id filter loads each numbered permit table into the dataset
@@ -131,7 +131,7 @@ namespace Bravara
                 ada11.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada11.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada11.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada11.Fill(set.Tables["H_Table_Parvane5"]);
             SqlDataAdapter ada12 = new SqlDataAdapter();
@@ -139,7 +139,7 @@ namespace Bravara
                 ada12.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada12.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada12.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada12.Fill(set.Tables["H_Table_Parvane6"]);
             SqlDataAdapter ada13 = new SqlDataAdapter();
@@ -147,7 +147,7 @@ namespace Bravara
                 ada13.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 ada13.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            ada13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            ada13.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             ada13.SelectCommand.Parameters.AddWithValue("@id", Id);
             ada13.Fill(set.Tables["H_Table_Parvane7"]);
 
@@ -214,7 +214,7 @@ namespace Bravara
             // Id is inserted into the formula without quotes, so it must be numeric text or
             // Crystal cannot parse the formula. The code_dy value is quoted and trimmed the same
             // way as in the permit queries, so the filter matches the rows loaded above.
-            r1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            r1.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             r1.SetParameterValue("name_os", Classfrm.OstanName);
             r1.SetParameterValue("nameb", Classfrm.BakhshName);
             r1.SetParameterValue("namedy", Classfrm.DehyariName);

@@ -38,7 +38,7 @@ namespace Bravara
                 da.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 da.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             da.Fill(ds.Tables["H_Table_Parvane"]);
@@ -48,7 +48,7 @@ namespace Bravara
                 d1.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d1.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d1.SelectCommand.Parameters.AddWithValue("@id", Id);
             d1.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -57,7 +57,7 @@ namespace Bravara
                 d2.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d2.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d2.SelectCommand.Parameters.AddWithValue("@id", Id);
             d2.Fill(ds.Tables["H_Table_Parvane3"]);
 
@@ -66,7 +66,7 @@ namespace Bravara
                 d3.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d3.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d3.SelectCommand.Parameters.AddWithValue("@id", Id);
             d3.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -75,7 +75,7 @@ namespace Bravara
                 d4.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d4.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d4.SelectCommand.Parameters.AddWithValue("@id", Id);
             d4.Fill(ds.Tables["H_Table_Parvane5"]);
 
@@ -84,7 +84,7 @@ namespace Bravara
                 d5.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d5.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d5.SelectCommand.Parameters.AddWithValue("@id", Id);
             d5.Fill(ds.Tables["H_Table_Parvane6"]);
 
@@ -93,7 +93,7 @@ namespace Bravara
                 d6.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 d6.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            d6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            d6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             d6.SelectCommand.Parameters.AddWithValue("@id", Id);
             d6.Fill(ds.Tables["H_Table_Parvane7"]);
 
@@ -104,7 +104,7 @@ namespace Bravara
             // empty.
             if (Id != "0")
             {
-                var b = writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id + "");
+                var b = writer.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id + "");
 
                 Bitmap newBitmap = new Bitmap(b);
 
@@ -246,7 +246,7 @@ namespace Bravara
             a.SetDataSource(ds);
             calriro.rep_set.seting(a);
             // Id is placed unquoted into the formula, so it has to be numeric text.
-            a.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
+            a.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
 
 
             a.SetParameterValue("name_os", Classfrm.OstanName);

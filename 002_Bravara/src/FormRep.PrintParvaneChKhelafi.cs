@@ -31,7 +31,7 @@ namespace Bravara
                 cmd6.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd6.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd6.SelectCommand.Parameters.AddWithValue("@id", Id);
             // Fill appends to the table, and the DataSet is new on every call, so rows from a
             // previous permit never carry over.
@@ -41,7 +41,7 @@ namespace Bravara
                 cmd7.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd7.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd7.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd7.Fill(myDS.Tables["H_Table_Parvane2"]);
             System.Data.SqlClient.SqlDataAdapter cmd8 = new System.Data.SqlClient.SqlDataAdapter();
@@ -49,7 +49,7 @@ namespace Bravara
                 cmd8.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd8.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd8.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd8.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd8.Fill(myDS.Tables["H_Table_Parvane3"]);
             System.Data.SqlClient.SqlDataAdapter cmd9 = new System.Data.SqlClient.SqlDataAdapter();
@@ -57,7 +57,7 @@ namespace Bravara
                 cmd9.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd9.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd9.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd9.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd9.Fill(myDS.Tables["H_Table_Parvane4"]);
             System.Data.SqlClient.SqlDataAdapter cmd10 = new System.Data.SqlClient.SqlDataAdapter();
@@ -65,7 +65,7 @@ namespace Bravara
                 cmd10.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd10.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd10.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd10.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd10.Fill(myDS.Tables["H_Table_Parvane5"]);
             System.Data.SqlClient.SqlDataAdapter cmd11 = new System.Data.SqlClient.SqlDataAdapter();
@@ -73,7 +73,7 @@ namespace Bravara
                 cmd11.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd11.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd11.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd11.Fill(myDS.Tables["H_Table_Parvane6"]);
             System.Data.SqlClient.SqlDataAdapter cmd12 = new System.Data.SqlClient.SqlDataAdapter();
@@ -82,7 +82,7 @@ namespace Bravara
             else
 
                 cmd12.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd12.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd12.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             cmd12.Fill(myDS.Tables["H_Table_Parvane7"]);
@@ -99,7 +99,7 @@ namespace Bravara
 
                 // The QR text is the online report URL for this village and permit. For example,
                 // code_dy "0412" and Id "57" end the URL with "code_dy=0412&Id=57".
-                System.Drawing.Bitmap bm = barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+                System.Drawing.Bitmap bm = barcodeWriter.Write("http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=0&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
 
                 Bitmap b = new Bitmap(bm); // referring to System.Drawing.BITMAP
                 // The image goes through a fixed file under the current directory, so the
@@ -248,7 +248,7 @@ namespace Bravara
             // Id is concatenated unquoted into the Crystal formula, so it must be numeric text.
             // The filter repeats the SQL WHERE clause, so the formula only narrows rows that are
             // already present.
-            crReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            crReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             crReport.SetParameterValue("name_os", Classfrm.OstanName);
             crReport.SetParameterValue("nameb", Classfrm.BakhshName);
             crReport.SetParameterValue("namedy", Classfrm.DehyariName);
@@ -325,7 +325,7 @@ namespace Bravara
                 cmd.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd.Fill(myDS.Tables["H_Table_Parvane"]);
             System.Data.SqlClient.SqlDataAdapter cmd1 = new System.Data.SqlClient.SqlDataAdapter();
@@ -333,7 +333,7 @@ namespace Bravara
                 cmd1.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd1.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd1.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd1.Fill(myDS.Tables["H_Table_Parvane2"]);
             System.Data.SqlClient.SqlDataAdapter cmd2 = new System.Data.SqlClient.SqlDataAdapter();
@@ -341,7 +341,7 @@ namespace Bravara
                 cmd2.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd2.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd2.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd2.Fill(myDS.Tables["H_Table_Parvane3"]);
             System.Data.SqlClient.SqlDataAdapter cmd3 = new System.Data.SqlClient.SqlDataAdapter();
@@ -349,7 +349,7 @@ namespace Bravara
                 cmd3.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd3.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd3.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd3.Fill(myDS.Tables["H_Table_Parvane4"]);
             System.Data.SqlClient.SqlDataAdapter cmd4 = new System.Data.SqlClient.SqlDataAdapter();
@@ -357,7 +357,7 @@ namespace Bravara
                 cmd4.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd4.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd4.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd4.Fill(myDS.Tables["H_Table_Parvane5"]);
             System.Data.SqlClient.SqlDataAdapter cmd5 = new System.Data.SqlClient.SqlDataAdapter();
@@ -365,7 +365,7 @@ namespace Bravara
                 cmd5.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 cmd5.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd5.SelectCommand.Parameters.AddWithValue("@id", Id);
             cmd5.Fill(myDS.Tables["H_Table_Parvane6"]);
             System.Data.SqlClient.SqlDataAdapter cmd6 = new System.Data.SqlClient.SqlDataAdapter();
@@ -374,7 +374,7 @@ namespace Bravara
             else
 
                 cmd6.SelectCommand = new System.Data.SqlClient.SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            cmd6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd6.SelectCommand.Parameters.AddWithValue("@id", Id);
 
             cmd6.Fill(myDS.Tables["H_Table_Parvane7"]);
@@ -383,7 +383,7 @@ namespace Bravara
             calriro.rep_set.seting(crReport);
             // As in PrintParvaneCH, Id is placed unquoted into the formula, so it must be numeric
             // text.
-            crReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            crReport.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             crReport.SetParameterValue("name_os", Classfrm.OstanName);
             crReport.SetParameterValue("nameb", Classfrm.BakhshName);
             crReport.SetParameterValue("namedy", Classfrm.DehyariName);

@@ -34,7 +34,7 @@ namespace Bravara
                 da.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da.SelectCommand.Parameters.AddWithValue("@id", Id);
             // Each Fill targets a table of the typed dataset by name, so the table names must
             // match the dataset definition exactly.
@@ -49,7 +49,7 @@ namespace Bravara
                 da1.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da1.SelectCommand.Parameters.AddWithValue("@id", Id);
             da1.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -62,7 +62,7 @@ namespace Bravara
                 da2.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da2.SelectCommand.Parameters.AddWithValue("@id", Id);
             da2.Fill(ds.Tables["H_Table_Parvane3"]);
             var da3 = new System.Data.SqlClient.SqlDataAdapter();
@@ -74,7 +74,7 @@ namespace Bravara
                 da3.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da3.SelectCommand.Parameters.AddWithValue("@id", Id);
             da3.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -87,7 +87,7 @@ namespace Bravara
                 da4.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da4.SelectCommand.Parameters.AddWithValue("@id", Id);
             da4.Fill(ds.Tables["H_Table_Parvane5"]);
             var da6 = new System.Data.SqlClient.SqlDataAdapter();
@@ -99,7 +99,7 @@ namespace Bravara
                 da6.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da6.SelectCommand.Parameters.AddWithValue("@id", Id);
             da6.Fill(ds.Tables["H_Table_Parvane6"]);
             var da7 = new System.Data.SqlClient.SqlDataAdapter();
@@ -111,7 +111,7 @@ namespace Bravara
                 da7.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da7.SelectCommand.Parameters.AddWithValue("@id", Id);
             da7.Fill(ds.Tables["H_Table_Parvane7"]);
             // The data source must be set before the selection formula and parameters, because it
@@ -120,7 +120,7 @@ namespace Bravara
             calriro.rep_set.seting(doc);
             // Id is spliced into the formula unquoted, so it must be a numeric string. The filter
             // selects the same record that the parameterised queries loaded.
-            doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() +
+            doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() +
                                          "'  and {H_Table_Parvane.id}=" + Id;
             // These parameters print the region names held in Classfrm. The report must declare
             // each of these parameter names.
@@ -191,7 +191,7 @@ namespace Bravara
                 da7.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da7.SelectCommand.Parameters.AddWithValue("@id", Id);
             // The main permit row goes into H_Table_Parvane, the table that the record selection
             // formula filters on.
@@ -205,7 +205,7 @@ namespace Bravara
                 da1.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da1.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da1.SelectCommand.Parameters.AddWithValue("@id", Id);
             da1.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -217,7 +217,7 @@ namespace Bravara
                 da2.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da2.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da2.SelectCommand.Parameters.AddWithValue("@id", Id);
             da2.Fill(ds.Tables["H_Table_Parvane3"]);
 
@@ -229,7 +229,7 @@ namespace Bravara
                 da3.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da3.SelectCommand.Parameters.AddWithValue("@id", Id);
             da3.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -241,7 +241,7 @@ namespace Bravara
                 da4.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da4.SelectCommand.Parameters.AddWithValue("@id", Id);
             da4.Fill(ds.Tables["H_Table_Parvane5"]);
             if (ClsFunction.ParvaneInInternet)
@@ -252,7 +252,7 @@ namespace Bravara
                 da6.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da6.SelectCommand.Parameters.AddWithValue("@id", Id);
             da6.Fill(ds.Tables["H_Table_Parvane6"]);
             var da11 = new System.Data.SqlClient.SqlDataAdapter();
@@ -264,7 +264,7 @@ namespace Bravara
                 da11.SelectCommand =
                     new System.Data.SqlClient.SqlCommand(
                         "select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da11.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da11.SelectCommand.Parameters.AddWithValue("@id", Id);
             // H_Table_Parvane7 holds the Ersal flag that the tests at 269 and 384 read.
             da11.Fill(ds.Tables["H_Table_Parvane7"]);
@@ -274,7 +274,7 @@ namespace Bravara
             bw.Format = BarcodeFormat.QR_CODE;
             // The QR payload ties this printout to its record through code_dy and Id. Both must
             // match the values used in the queries above.
-            var br= bw.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=1&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id);
+            var br= bw.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=1&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
             var im=new Bitmap(br);
             // The Temporary folder is resolved from the current working directory, not the
             // executable's folder. The same path is read back on the next step.
@@ -423,7 +423,7 @@ namespace Bravara
             calriro.rep_set.seting(doc);
             // Id is spliced into the formula unquoted, so it must be numeric. The filter selects
             // the same record that the queries loaded.
-            doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            doc.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
             doc.SetParameterValue("name_os", Classfrm.OstanName);
             doc.SetParameterValue("nameb", Classfrm.BakhshName);
             doc.SetParameterValue("namedy", Classfrm.DehyariName);

@@ -123,7 +123,7 @@ namespace Bravara
             da12.Fill(ds, "H_Table_Parvane7");
             // The QR text is the online copy's address. It carries Noe=2, the trimmed code_dy and
             // the raw Id, so scanning it opens this permit.
-            string websitaddress = "http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=2&code_dy=" + ClsFunction.code_dy.ToString().Trim() + "&Id=" + Id;
+            string websitaddress = "http://203.0.113.10:810/FormJame/Frm_ReportPS.aspx?Noe=2&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id;
             var writer = new ZXing.BarcodeWriter();
             writer.Format = ZXing.BarcodeFormat.QR_CODE;
             var result = writer.Write(websitaddress);
@@ -216,7 +216,7 @@ namespace Bravara
             calriro.rep_set.seting(r);
             // Even after the SQL filters, the report is limited again to this village and Id. Id
             // is inserted without quotes, so it has to be numeric text.
-            r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
+            r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
             r.SetParameterValue("name_os", Classfrm.OstanName);
             r.SetParameterValue("nameb", Classfrm.BakhshName);
             r.SetParameterValue("namedy", Classfrm.DehyariName);
@@ -363,7 +363,7 @@ namespace Bravara
             da12.Fill(ds, "H_Table_Parvane7");
             r.SetDataSource(ds);
             calriro.rep_set.seting(r);
-            r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
+            r.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id + "";
             // The parameter names used here (name_b, name_dy, name_sh, Sal) are the ones this
             // report layout declares. They differ from the certificate's names.
             r.SetParameterValue("name_b", Classfrm.BakhshName);
@@ -381,7 +381,7 @@ namespace Bravara
         /// </summary>
         private static void AddParvaneParameters(SqlDataAdapter adapter, string Id)
         {
-            adapter.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            adapter.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             // A null Id is sent as DBNull. Because "id = NULL" never matches, every permit table
             // then stays empty.
             adapter.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);

@@ -237,7 +237,7 @@ namespace Bravara
             // The record filter is built by concatenating Id unquoted as a number, so Id must be a
             // numeric string; an empty Id leaves the formula ending in "=" and the report fails to
             // load.
-            rpt.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            rpt.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
             rpt.SetParameterValue("name_os", Classfrm.OstanName);
             rpt.SetParameterValue("nameb", Classfrm.BakhshName);

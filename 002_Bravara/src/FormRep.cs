@@ -152,7 +152,7 @@ namespace Bravara
                 dard.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
             // code_dy is trimmed so that padding spaces do not stop rows from matching. The
             // selection formula at the end uses the same trimmed value.
-            dard.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             // A null Id is sent as DBNull. "id = NULL" matches no row, so the permit tables stay
             // empty and the report prints nothing.
             dard.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
@@ -165,7 +165,7 @@ namespace Bravara
                 dard22.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard22.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard22.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard22.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard22.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard22.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -174,7 +174,7 @@ namespace Bravara
                 dard3.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard3.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard3.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard3.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard3.Fill(ds.Tables["H_Table_Parvane3"]);
 
@@ -183,7 +183,7 @@ namespace Bravara
                 dard4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard4.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard4.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -192,7 +192,7 @@ namespace Bravara
                 dard5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard5.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard5.Fill(ds.Tables["H_Table_Parvane5"]);
 
@@ -202,7 +202,7 @@ namespace Bravara
                 dard6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard6.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard6.Fill(ds.Tables["H_Table_Parvane6"]);
 
@@ -211,7 +211,7 @@ namespace Bravara
                 dard7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard7.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard7.Fill(ds.Tables["H_Table_Parvane7"]);
 
@@ -225,7 +225,7 @@ namespace Bravara
 
             // This filters the bound main permit table again, by the trimmed code_dy and the Id.
             // Id is placed unquoted, so it must be numeric text.
-            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim()+ "'  and {H_Table_Parvane.id}=" + Id;
+            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim()+ "'  and {H_Table_Parvane.id}=" + Id;
 
             // These parameter names differ from the levy sheets (name_os rather than POstan). They
             // must match the names defined in the parvaneh report.
@@ -296,7 +296,7 @@ namespace Bravara
                 dard.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard.SelectCommand = new SqlCommand("select * from H_Table_Parvane where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard.Fill(ds.Tables["H_Table_Parvane"]);
 
@@ -305,7 +305,7 @@ namespace Bravara
                 dard22.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard22.SelectCommand = new SqlCommand("select * from H_Table_Parvane2 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard22.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard22.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard22.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard22.Fill(ds.Tables["H_Table_Parvane2"]);
 
@@ -314,7 +314,7 @@ namespace Bravara
                 dard33.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard33.SelectCommand = new SqlCommand("select * from H_Table_Parvane3 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard33.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard33.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard33.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard33.Fill(ds.Tables["H_Table_Parvane3"]);
 
@@ -323,7 +323,7 @@ namespace Bravara
                 dard4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard4.SelectCommand = new SqlCommand("select * from H_Table_Parvane4 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard4.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard4.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard4.Fill(ds.Tables["H_Table_Parvane4"]);
 
@@ -332,7 +332,7 @@ namespace Bravara
                 dard5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard5.SelectCommand = new SqlCommand("select * from H_Table_Parvane5 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard5.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard5.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard5.Fill(ds.Tables["H_Table_Parvane5"]);
 
@@ -342,7 +342,7 @@ namespace Bravara
                 dard6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard6.SelectCommand = new SqlCommand("select * from H_Table_Parvane6 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard6.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard6.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard6.Fill(ds.Tables["H_Table_Parvane6"]);
 
@@ -351,7 +351,7 @@ namespace Bravara
                 dard7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.ConEnternet);
             else
                 dard7.SelectCommand = new SqlCommand("select * from H_Table_Parvane7 where code_dy=@code_dy and id =@id ", ClsFunction.con);
-            dard7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            dard7.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             dard7.SelectCommand.Parameters.AddWithValue("@id", (object)Id ?? DBNull.Value);
             dard7.Fill(ds.Tables["H_Table_Parvane7"]);
 
@@ -359,7 +359,7 @@ namespace Bravara
 
             calriro.rep_set.seting(rep);
 
-            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.ToString().Trim() + "'  and {H_Table_Parvane.id}=" + Id;
+            rep.RecordSelectionFormula = "{H_Table_Parvane.code_dy}='" + ClsFunction.code_dy.Trim() + "'  and {H_Table_Parvane.id}=" + Id;
 
             rep.SetParameterValue("name_os", Classfrm.OstanName);
             rep.SetParameterValue("nameb", Classfrm.BakhshName);

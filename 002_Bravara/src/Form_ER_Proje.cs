@@ -775,7 +775,7 @@ namespace Bravara
             else
             {
 
-                Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+                Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
                 Miritor.set_data.FrmName = Name.ToString().Trim();
                 if (Id.Text.Trim() == "")
                 {

@@ -537,7 +537,7 @@ namespace Bravara
 
         private void TIdM_TextChanged(object sender, EventArgs e)
         {
-            dtr2 = ClsFunction.FunQry(false, "select IdZ, Id,IdM,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and Id= Table_ER_ZarayebListMashin.IdM  ) as  IdMn, TmabSa, TDateAsM, TDateTaM, TSharhM     FROM                 Table_ER_ZarayebListMashin  where  Id='" + TIdM.Text.Trim().Replace("'", "''") + "' and IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' ");
+            dtr2 = ClsFunction.FunQry(false, "select IdZ, Id,IdM,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.Trim() + "' and Id= Table_ER_ZarayebListMashin.IdM  ) as  IdMn, TmabSa, TDateAsM, TDateTaM, TSharhM     FROM                 Table_ER_ZarayebListMashin  where  Id='" + TIdM.Text.Trim().Replace("'", "''") + "' and IdZ='" + CodeList + "' and code_dy='" + ClsFunction.code_dy + "' ");
             if (dtr2.Rows.Count > 0)
             {
                 IdMn.Text = dtr2.Rows[0]["IdMn"].ToString();

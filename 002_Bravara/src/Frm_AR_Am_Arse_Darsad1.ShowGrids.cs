@@ -407,7 +407,7 @@ namespace Bravara
             // The subquery swaps the IdM key for its name from the tariff table, scoped to the
             // same code_dy. If no tariff row matches, the cell comes back null.
             dt = ClsFunction.FunQry
-                   (false, "select IdZ, Id,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and Id= Table_ER_ZarayebListMashin.IdM  ) as  IdM, TmabSa, TDateAsM, TDateTaM, TSharhM   FROM            Table_ER_ZarayebListMashin  where  IdZ='" + CodeList + "' "
+                   (false, "select IdZ, Id,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.Trim() + "' and Id= Table_ER_ZarayebListMashin.IdM  ) as  IdM, TmabSa, TDateAsM, TDateTaM, TSharhM   FROM            Table_ER_ZarayebListMashin  where  IdZ='" + CodeList + "' "
                     + sqldt
                     + "  and code_dy='" + ClsFunction.code_dy + "'  order by Id");
 

@@ -420,7 +420,7 @@ namespace Bravara
         {
 
             System.Data.DataTable Dt = new System.Data.DataTable();
-            Dt = ClsFunction.FunQry(false, " SELECT Table_Avarez_Daryaft.Id, Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft left JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code where  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.ToString().Trim()) + "' and Table_Avarez_Daryaft.IdAvarez='" + SqlText(IdAvarez.ToString().Trim()) + "' and Table_Avarez_Daryaft.TAvarez='" + SqlText(TAvarez.ToString().Trim()) + "' and (ltrim(rtrim(shobe_show.code_a))+'/'+ltrim(rtrim(shobe_show.code_sha))+'/'+ltrim(rtrim(shobe_show.code_ba))+'/'+ltrim(rtrim(shobe_show.code_da))+'/'+ltrim(rtrim(shobe_show.code_dy)))=Table_Avarez_Daryaft.code_dy order by Id ");
+            Dt = ClsFunction.FunQry(false, " SELECT Table_Avarez_Daryaft.Id, Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft left JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code where  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.Trim()) + "' and Table_Avarez_Daryaft.IdAvarez='" + SqlText(IdAvarez.ToString().Trim()) + "' and Table_Avarez_Daryaft.TAvarez='" + SqlText(TAvarez.ToString().Trim()) + "' and (ltrim(rtrim(shobe_show.code_a))+'/'+ltrim(rtrim(shobe_show.code_sha))+'/'+ltrim(rtrim(shobe_show.code_ba))+'/'+ltrim(rtrim(shobe_show.code_da))+'/'+ltrim(rtrim(shobe_show.code_dy)))=Table_Avarez_Daryaft.code_dy order by Id ");
             DgF1.DataSource = null;
             DgF1.DataSource = Dt;
             DgF1.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.False;
@@ -510,7 +510,7 @@ namespace Bravara
             else
             {
 
-                ClsFunction.FunQry(false, "insert into Table_Avarez_Daryaft(Id,IdAvarez,code_dy,Tarikh,Mablagh,IDBank,IDShobe,ShomareFish,Sharh,TAvarez) values ('" + ClsFunction.MaxId("Table_Avarez_Daryaft", Id.Trim(), "") + "','" + SqlText(IdAvarez.ToString().Trim()) + "','" + ClsFunction.code_dy.ToString().Trim() + "','" + SqlText(Tarikh.Text.Trim()) + "',N'" + ClsFunction.Val(Mablagh.Text).ToString() + "',N'" + ClsFunction.Val(IDBank.Trim()).ToString() + "',N'" + ClsFunction.Val(IDShobe.Trim()).ToString() + "',N'" + ClsFunction.toPersianSQL(ShomareFish.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "','" + SqlText(TAvarez.ToString().Trim()) + "')"); 
+                ClsFunction.FunQry(false, "insert into Table_Avarez_Daryaft(Id,IdAvarez,code_dy,Tarikh,Mablagh,IDBank,IDShobe,ShomareFish,Sharh,TAvarez) values ('" + ClsFunction.MaxId("Table_Avarez_Daryaft", Id.Trim(), "") + "','" + SqlText(IdAvarez.ToString().Trim()) + "','" + ClsFunction.code_dy.Trim() + "','" + SqlText(Tarikh.Text.Trim()) + "',N'" + ClsFunction.Val(Mablagh.Text).ToString() + "',N'" + ClsFunction.Val(IDBank.Trim()).ToString() + "',N'" + ClsFunction.Val(IDShobe.Trim()).ToString() + "',N'" + ClsFunction.toPersianSQL(ShomareFish.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(Sharh.Text.Trim()) + "','" + SqlText(TAvarez.ToString().Trim()) + "')"); 
             }
 
             Reset();
@@ -633,7 +633,7 @@ namespace Bravara
         {
             if (DgF1.CurrentRow == null || DgF1.CurrentRow.Cells[0].Value == null) return;
             System.Data.DataTable Dt = new System.Data.DataTable();
-            Dt = ClsFunction.FunQry(false, " SELECT  Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft INNER JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code and  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.ToString().Trim()) + "' and Table_Avarez_Daryaft.Id='" + SqlText(DgF1.CurrentRow.Cells[0].Value.ToString()) + "' and Table_Avarez_Daryaft.IdAvarez ='" + SqlText(IdAvarez.ToString().Trim()) + "'");
+            Dt = ClsFunction.FunQry(false, " SELECT  Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft INNER JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code and  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.Trim()) + "' and Table_Avarez_Daryaft.Id='" + SqlText(DgF1.CurrentRow.Cells[0].Value.ToString()) + "' and Table_Avarez_Daryaft.IdAvarez ='" + SqlText(IdAvarez.ToString().Trim()) + "'");
             if (Dt.Rows.Count == 0) return;
             Id = DgF1.CurrentRow.Cells[0].Value.ToString();
             IDBank = Dt.Rows[0]["code_b"].ToString();
@@ -658,7 +658,7 @@ namespace Bravara
         {
             if (DgF1.CurrentRow == null || DgF1.CurrentRow.Cells[0].Value == null) return;
             System.Data.DataTable Dt = new System.Data.DataTable();
-            Dt = ClsFunction.FunQry(false, " SELECT  Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft INNER JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code and  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.ToString().Trim()) + "' and Table_Avarez_Daryaft.Id='" + SqlText(DgF1.CurrentRow.Cells[0].Value.ToString()) + "' and Table_Avarez_Daryaft.IdAvarez ='" + SqlText(IdAvarez.ToString().Trim()) + "'");
+            Dt = ClsFunction.FunQry(false, " SELECT  Table_Avarez_Daryaft.Tarikh,Table_Avarez_Daryaft.Mablagh,Table_Avarez_Daryaft.IDBank,Table_Avarez_Daryaft.IDShobe,Table_Avarez_Daryaft.ShomareFish,Table_Avarez_Daryaft.Sharh, shobe_show.code, shobe_show.code_b,shobe_show.name_k from Table_Avarez_Daryaft INNER JOIN shobe_show  on Table_Avarez_Daryaft.IDBank = shobe_show.code_b and Table_Avarez_Daryaft.IDShobe= shobe_show.code and  Table_Avarez_Daryaft.code_dy='" + SqlText(ClsFunction.code_dy.Trim()) + "' and Table_Avarez_Daryaft.Id='" + SqlText(DgF1.CurrentRow.Cells[0].Value.ToString()) + "' and Table_Avarez_Daryaft.IdAvarez ='" + SqlText(IdAvarez.ToString().Trim()) + "'");
             if (Dt.Rows.Count == 0) return;
 
             Id = DgF1.CurrentRow.Cells[0].Value.ToString();

@@ -205,7 +205,7 @@ namespace Bravara
 
         private void toolStripButton1_Click(object sender, EventArgs e)
         {
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = this.Text.Trim();
             if (TId.Text.Trim()=="")
             {

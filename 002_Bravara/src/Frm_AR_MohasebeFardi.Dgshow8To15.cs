@@ -903,7 +903,7 @@ namespace Bravara
             // scalar subquery.
             Dt = ClsFunction.FunQry(false, "select " +
                 "(SELECT        Name " +
-                "FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' " +
+                "FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + ClsFunction.code_dy.Trim() + "' " +
                 "and Id= Table_AR_MohasebeFardiParvane.TMasahatK " +
                 " )   as  TMasahatK, Id,CodeKhanevar, IdShaksh, TNameShakhash2 as NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardiParvane.Avarez and " +
                 "code_dy='" + ClsFunction.code_dy + "') as Avarez ,cast( Co1_2 as nvarchar(10)) as Noe ,Shart_T, cast(0 as nvarchar(10)) as " +

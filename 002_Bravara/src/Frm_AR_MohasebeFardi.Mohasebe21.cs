@@ -492,7 +492,7 @@ namespace Bravara
 
             // Id is passed through Val, so an empty Id becomes 0 and matches only a row whose Id
             // is 0.
-            dt88 = ClsFunction.FunQry(false, "select * from " + db_name + "  where Id='" + ClsFunction.Val(id.Trim()) + "'  and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+            dt88 = ClsFunction.FunQry(false, "select * from " + db_name + "  where Id='" + ClsFunction.Val(id.Trim()) + "'  and code_dy='" + ClsFunction.code_dy.Trim() + "'");
 
             // The dialog opens only if a matching saved row exists for this village code.
             if (dt88.Rows.Count < 1 )
@@ -500,7 +500,7 @@ namespace Bravara
             else
             {
                 Miritor.set_data.FrmName = TAvarez.Text.Trim();
-                Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+                Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
                 // When an Id is present, HasId is true. OnlyShow and HasRecordInDb are set to
                 // false on both branches of the checks below.
                 if (id.Trim() == "")

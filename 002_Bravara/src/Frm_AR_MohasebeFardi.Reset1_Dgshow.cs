@@ -395,7 +395,7 @@ namespace Bravara {
             DataTable dt = new DataTable();
             dt = ClsFunction.FunQry(false,"select Id,CodeKhanevar, IdShaksh, NameShaksh, (select Name from Table_AR_M_Avarez where Id=Table_AR_MohasebeFardi.Avarez and code_dy='"+ClsFunction.code_dy+"') as Avarez "+
             " ,cast( Noe as nvarchar(10)) as Noe , cast(NoeSayer as nvarchar(10)) as  NoeSayer, ZaribAvarez, Shart_T, ToleHesar, DateAvarez, Sharh, Mab,NameShaksh as  LastNameTag,DarsadTakhpiph,Takhpiph  ,Mab-Takhpiph as MabKol "+
-                " from Table_AR_MohasebeFardi where  Avarez='" + TAvarez.Tag.ToString() + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' " + lstr +" order by Id");
+                " from Table_AR_MohasebeFardi where  Avarez='" + TAvarez.Tag.ToString() + "' and code_dy='" + ClsFunction.code_dy.Trim() + "' " + lstr +" order by Id");
 
 
             try

@@ -91,7 +91,7 @@ namespace Bravara
                 if (ClsFunction.code_dy.Substring(0, 2) == "04")
                 {
                     DataTable dt1 = new DataTable();
-                    dt1 = ClsFunction.FunQry(false, "select id from Table_P_zamayem where code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and FrmName=N'" + TAvarez.Text.Trim().Replace("'", "''") + "' and CodeRadif='" + (IdPI ?? "").Replace("'", "''") + "'");
+                    dt1 = ClsFunction.FunQry(false, "select id from Table_P_zamayem where code_dy='" + ClsFunction.code_dy.Trim() + "' and FrmName=N'" + TAvarez.Text.Trim().Replace("'", "''") + "' and CodeRadif='" + (IdPI ?? "").Replace("'", "''") + "'");
                     if (dt1.Rows.Count == 0)
                     {
                         FarsiMessageBox.MsgBox.ShowMessage(0, "نامه ارزش گذاری زمین پیوست نشده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);

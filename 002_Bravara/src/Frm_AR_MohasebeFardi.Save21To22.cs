@@ -51,7 +51,7 @@ namespace Bravara
                     // An attachment counts only if it belongs to the same code_dy, has FrmName
                     // equal to the fee title, and has CodeRadif equal to IdPI.
                     SqlCommand selBenefit = new SqlCommand("select id from Table_P_zamayem where code_dy=@code_dy and FrmName=@FrmName and CodeRadif=@CodeRadif", Fensaro.set_data.con);
-                    selBenefit.Parameters.AddWithValue("code_dy", ClsFunction.code_dy.ToString().Trim());
+                    selBenefit.Parameters.AddWithValue("code_dy", ClsFunction.code_dy.Trim());
                     selBenefit.Parameters.AddWithValue("FrmName", TAvarez.Text.Trim());
                     selBenefit.Parameters.AddWithValue("CodeRadif", IdPI);
                     using (SqlDataAdapter daBenefit = new SqlDataAdapter(selBenefit))

@@ -412,7 +412,7 @@ namespace Bravara
                         Cmd.Connection = Fensaro.set_data.con;
                         Cmd.CommandText = "insert into Table_AR_MohasebeFardi(code_dy, Id, CodeKhanevar, IdShaksh, NameShaksh, Avarez, Noe, NoeSayer, ToleHesar, DateAvarez, Sharh, Mab, DarsadTakhpiph,Takhpiph,Dasti,ZaribAvarez,Shart_T) values (@code_dy, @Id, @CodeKhanevar, @IdShaksh, @NameShaksh, @Avarez, @Noe, @NoeSayer, @ToleHesar, @DateAvarez, @Sharh, @Mab, @DarsadTakhpiph, @Takhpiph, @Dasti, @ZaribAvarez, @Shart_T)";
                         // code_dy is trimmed on insert but not on update.
-                        Cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy.ToString().Trim());
+                        Cmd.Parameters.AddWithValue("code_dy", ClsFunction.code_dy.Trim());
                         // MaxId receives the typed Id or an empty string, and its result is the
                         // new key.
                         Cmd.Parameters.AddWithValue("Id", ClsFunction.MaxId("Table_AR_MohasebeFardi", TId.Text.Trim(), ""));

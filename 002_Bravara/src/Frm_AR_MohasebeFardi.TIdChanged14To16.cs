@@ -221,7 +221,7 @@ namespace Bravara
                 // The subquery adds IdMn, the Name from Table_EP_Tarif for the "انواع ادوات" form
                 // in this village whose Id equals the record's TMasahatK. If nothing matches, IdMn
                 // is DBNull and shows as an empty string.
-                dtr = ClsFunction.FunQry(false, "  select  *,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + SqlText(ClsFunction.code_dy.ToString().Trim()) + "' and Id= Table_AR_MohasebeFardiParvane.TMasahatK  ) as  IdMn  from Table_AR_MohasebeFardiParvane  where   Noe='15' and   Id='" + SqlText(TId15.Text.Trim()) + "' and code_dy='" + SqlText(ClsFunction.code_dy) + "'") ;
+                dtr = ClsFunction.FunQry(false, "  select  *,(SELECT        Name  FROM            Table_EP_Tarif WHERE        (FormName = N'انواع ادوات') and   code_dy='" + SqlText(ClsFunction.code_dy.Trim()) + "' and Id= Table_AR_MohasebeFardiParvane.TMasahatK  ) as  IdMn  from Table_AR_MohasebeFardiParvane  where   Noe='15' and   Id='" + SqlText(TId15.Text.Trim()) + "' and code_dy='" + SqlText(ClsFunction.code_dy) + "'") ;
                 // Identity fields are read from the first row and the rest from the last, as for
                 // kind 14.
                 if (dtr.Rows.Count > 0)

@@ -51,7 +51,7 @@ namespace Bravara
         public void dgshow()
         {
             DataTable dtr = new DataTable();
-            dtr = ClsFunction.FunQry(false, "select * ,replace(Shomare,',','') as Shomarea,(select Name from Table_EP_Tarif where (FormName='انواع ادوات' and Id=Table_ER_Adavat.Noe and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As CodeMelliTag from Table_ER_Adavat where code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' order by Id");
+            dtr = ClsFunction.FunQry(false, "select * ,replace(Shomare,',','') as Shomarea,(select Name from Table_EP_Tarif where (FormName='انواع ادوات' and Id=Table_ER_Adavat.Noe and code_dy='" + ClsFunction.code_dy.Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As CodeMelliTag from Table_ER_Adavat where code_dy='" + ClsFunction.code_dy.Trim() + "' order by Id");
             try
             {
                 Dg.DataSource = null;
@@ -136,7 +136,7 @@ namespace Bravara
                 {
                     TShomare = TShomare1.Text.Trim() + "," + TShomare2.Text.Trim() + "," + TShomare3.Text.Trim();
                     ClsFunction.FunQry(false, " insert into Table_ER_Adavat(Id,code_dy,Sharh,Noe,Flag,GheyreFaal,Shomare,DateSakht,Name,Sukht,LastName)" +
-                                             " values ('" + ClsFunction.MaxId("Table_ER_Adavat", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoe.Tag.ToString() + "','0',"
+                                             " values ('" + ClsFunction.MaxId("Table_ER_Adavat", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoe.Tag.ToString() + "','0',"
                                              + " '" + ChGheyreFaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomare.ToString()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',"
                                              + "N'" + ClsFunction.toPersianSQL(CoSukht.SelectedItem.ToString()) + "',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
                     Sharh_Save_Delete();
@@ -253,7 +253,7 @@ namespace Bravara
             }
             else
             {
-                dtr = ClsFunction.FunQry(false, "select * ,(select Name from Table_EP_Tarif where (FormName='انواع ادوات' and Id=Table_ER_Adavat.Noe and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "')) As CodeMelliTag from Table_ER_Adavat where   Id='" + ClsFunction.toPersianSQL(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+                dtr = ClsFunction.FunQry(false, "select * ,(select Name from Table_EP_Tarif where (FormName='انواع ادوات' and Id=Table_ER_Adavat.Noe and code_dy='" + ClsFunction.code_dy.Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Adavat.LastName and Id= Table_ER_Adavat.Name and code_dy='" + ClsFunction.code_dy + "')) As CodeMelliTag from Table_ER_Adavat where   Id='" + ClsFunction.toPersianSQL(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
                 if (dtr.Rows.Count > 0)
                 {
                     TCodeMelli.Text = dtr.Rows[dtr.Rows.Count - 1]["CodeMelliTag"].ToString();
@@ -695,7 +695,7 @@ namespace Bravara
 
         private void toolStripButton1_Click(object sender, EventArgs e)
         {
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = this.Text.Trim();
             if (TId.Text.Trim() == "")
             {
@@ -735,7 +735,7 @@ namespace Bravara
             idafradForZamayem = ClsFunction.MaxId("Table_ER_Adavat", TId.Text.Trim(), "");
             TShomare = TShomare1.Text.Trim() + "," + TShomare2.Text.Trim() + "," + TShomare3.Text.Trim();
             ClsFunction.FunQry(false, " insert into Table_ER_Adavat(Id,code_dy,Sharh,Noe,Flag,GheyreFaal,Shomare,DateSakht,Name,Sukht,LastName)" +
-                                             " values ('" + idafradForZamayem + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoe.Tag.ToString() + "','0',"
+                                             " values ('" + idafradForZamayem + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoe.Tag.ToString() + "','0',"
                                              + " '" + ChGheyreFaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomare.ToString()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',"
                                              + "N'',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
             TId.Text = idafradForZamayem;

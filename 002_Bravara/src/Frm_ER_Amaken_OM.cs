@@ -272,7 +272,7 @@ namespace Bravara
             System.Data.SqlClient.SqlCommand cmd = new System.Data.SqlClient.SqlCommand(
                 "insert into " + TableName + "(Id,code_dy,Flag) values (@Id,@code_dy,'0')", ClsFunction.con);
             cmd.Parameters.AddWithValue("@Id", id);
-            cmd.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            cmd.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             cmd.ExecuteNonQuery();
             TId.Text = id;
             TId.Enabled = false;

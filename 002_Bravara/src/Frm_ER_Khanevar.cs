@@ -36,7 +36,7 @@ namespace Bravara
             if (TId.Text.Trim() != "")
             {
                 DataTable dt1 = new DataTable();
-                dt1 = ClsFunction.FunQry(false, "select Id from  Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy ='"+ClsFunction.code_dy.ToString().Trim()+"'");
+                dt1 = ClsFunction.FunQry(false, "select Id from  Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy ='"+ClsFunction.code_dy.Trim()+"'");
 
                 if (dt1.Rows.Count > 0)
                 {
@@ -46,7 +46,7 @@ namespace Bravara
                 else
                 {
 
-                    ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.ToString().Trim() + "','" + ChSaken.Checked + "','" + SqlText(TPhone.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "',N'" +ClsFunction.toPersianSQL( TCodePosti.Text.Trim()) + "',N'" +ClsFunction.toPersianSQL( TAddress.Text.Trim()) + "','0')");
+                    ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.Trim() + "','" + ChSaken.Checked + "','" + SqlText(TPhone.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "',N'" +ClsFunction.toPersianSQL( TCodePosti.Text.Trim()) + "',N'" +ClsFunction.toPersianSQL( TAddress.Text.Trim()) + "','0')");
                     Sharh_Save_Delete();
 
                     ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second, "ثبت", "دهیاری", this.Text.Trim(), "کد" + (Convert.ToInt32(ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "")) - 1) + "," + ShartHazf, "");
@@ -64,7 +64,7 @@ namespace Bravara
             }
             else if (TId.Text.Trim() == "")
             {
-                ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.ToString().Trim() + "','" + ChSaken.Checked + "','" + SqlText(TPhone.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TCodePosti.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "','0')");
+                ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.Trim() + "','" + ChSaken.Checked + "','" + SqlText(TPhone.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TCodePosti.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "','0')");
                 Sharh_Save_Delete();
 
                 ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second, "ثبت", "دهیاری", this.Text.Trim(), "کد" + (Convert.ToInt32(ClsFunction.MaxId("Table_ER_Khanevar", TId.Text.Trim(), "")) - 1) + "," + ShartHazf, "");
@@ -139,7 +139,7 @@ namespace Bravara
          
 
             DataTable dt = new DataTable();
-            dt = ClsFunction.FunQry(false, "select *, (SELECT  COUNT(CodeMelli) AS Expr1 FROM Table_ER_Khanevar_Afrad  WHERE (CodeKhanevar = View_Khanevar.CodeKhanevar and Fot='0' and code_dy='" + ClsFunction.code_dy + "')) AS count from View_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'  and Sarparast='1'");
+            dt = ClsFunction.FunQry(false, "select *, (SELECT  COUNT(CodeMelli) AS Expr1 FROM Table_ER_Khanevar_Afrad  WHERE (CodeKhanevar = View_Khanevar.CodeKhanevar and Fot='0' and code_dy='" + ClsFunction.code_dy + "')) AS count from View_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'  and Sarparast='1'");
             try
             {
                 Dg.DataSource = null;
@@ -200,7 +200,7 @@ namespace Bravara
 
 
                 DataTable dt1 = new DataTable();
-                dt1 = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "' and CodeKhanevar='" + SqlText(TId.Text.Trim()) + "' and Sarparast ='1'");
+                dt1 = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar_Afrad where code_dy ='" + ClsFunction.code_dy.Trim() + "' and CodeKhanevar='" + SqlText(TId.Text.Trim()) + "' and Sarparast ='1'");
                 if (dt1.Rows.Count < 1)
                 {
                     FarsiMessageBox.MsgBox.ShowMessage(0, "برای این خانوار سرپرست ثبت نشده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -216,9 +216,9 @@ namespace Bravara
 
                         DataTable dtt = new DataTable();
 
-                        dtt = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and Flag='0'");
+                        dtt = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "' and Flag='0'");
 
-                        ClsFunction.FunQry(false, " update Table_ER_Khanevar set Saken = '" + ChSaken.Checked + "', Phone = '" + SqlText(TPhone.Text.Trim()) + "', Flag = '0', Khiaban = N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "', Kuche = N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "' ,Pelak=N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "', CodePosti='" + SqlText(TCodePosti.Text.Trim()) + "' ,Address = N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "' where Id = '" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' ");
+                        ClsFunction.FunQry(false, " update Table_ER_Khanevar set Saken = '" + ChSaken.Checked + "', Phone = '" + SqlText(TPhone.Text.Trim()) + "', Flag = '0', Khiaban = N'" + ClsFunction.toPersianSQL(TKhiaban.Text.Trim()) + "', Kuche = N'" + ClsFunction.toPersianSQL(TKuche.Text.Trim()) + "' ,Pelak=N'" + ClsFunction.toPersianSQL(TPelak.Text.Trim()) + "', CodePosti='" + SqlText(TCodePosti.Text.Trim()) + "' ,Address = N'" + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "' where Id = '" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "' ");
                         if (dtt.Rows.Count > 0)
                         {
                             Sharh_Save_Delete();
@@ -312,7 +312,7 @@ namespace Bravara
             else
             {
              
-                  dtr = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar where  Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                  dtr = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar where  Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
                     if (dtr.Rows.Count > 0)
                     {
                         if (TId.Enabled == true)
@@ -379,7 +379,7 @@ namespace Bravara
         {
 
             DataTable dt1 = new DataTable();
-            dt1 = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and Flag = '1' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+            dt1 = ClsFunction.FunQry(false, "select * from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and Flag = '1' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
             if (dt1.Rows.Count > 0)
             {
                 FarsiMessageBox.MsgBox.ShowMessage(0, "کد  " + TId.Text.Trim() + " توسط کاربر دیگری باز شده است ", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -391,7 +391,7 @@ namespace Bravara
                 if (result == DialogResult.Yes)
                 {
 
-                    ClsFunction.FunQry(false, "update Table_ER_Khanevar set Flag='1' where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                    ClsFunction.FunQry(false, "update Table_ER_Khanevar set Flag='1' where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
                     TId.Enabled = false;
                     TKhiaban.Enabled = true;
                     TKuche.Enabled = true;
@@ -433,8 +433,8 @@ namespace Bravara
                 if (result == DialogResult.Yes)
                 {
                     Classfrm.SForm_ER_Khanevar_Afrad.CodeKhanevar = 0;
-                    ClsFunction.FunQry(false, "delete from Table_ER_Khanevar_Afrad where CodeKhanevar='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
-                    ClsFunction.FunQry(false, "delete from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                    ClsFunction.FunQry(false, "delete from Table_ER_Khanevar_Afrad where CodeKhanevar='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
+                    ClsFunction.FunQry(false, "delete from Table_ER_Khanevar where Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
                     ClsFunction.FunQry(false, "delete from Table_P_zamayem where code_dy='" + ClsFunction.code_dy + "' and FrmName=N'" + ClsFunction.toPersianSQL("مشخصات افراد خانواده")+"' and CodeRadif like N'"+SqlText(TId.Text.Trim())+"/%'");
                     Sharh_Save_Delete();
 
@@ -984,7 +984,7 @@ namespace Bravara
                             {
                                 addresskol = ClsFunction.toPersianSQL(dt.Rows[i][24].ToString().Trim());
                             }
-                            ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + SqlText(dblast) + "','" + ClsFunction.code_dy.ToString().Trim() + "','" + ChSaken.Checked + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][19].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][20].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][21].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][22].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][23].ToString().Trim()) + "',N'" + addresskol + "','0')");
+                            ClsFunction.FunQry(false, "insert into Table_ER_Khanevar(Id,code_dy,Saken,Phone,Khiaban,Kuche,Pelak,CodePosti,Address,Flag) values('" + SqlText(dblast) + "','" + ClsFunction.code_dy.Trim() + "','" + ChSaken.Checked + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][19].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][20].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][21].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][22].ToString().Trim()) + "',N'" + ClsFunction.toPersianSQL(dt.Rows[i][23].ToString().Trim()) + "',N'" + addresskol + "','0')");
                         }
                         string Ttavallod = dt.Rows[i][8].ToString().Trim();
                         string TLastname = dt.Rows[i][18].ToString().Trim();
@@ -1046,7 +1046,7 @@ namespace Bravara
                         if (dt1.Rows.Count == 0)
                         {
                             Tshoql = ClsFunction.MaxId("Table_EP_Tarif", TId.Text.Trim(), "");
-                            ClsFunction.FunQry(false, "insert into Table_EP_Tarif(  Id, FormName, code_dy, Name, Sharh, Flag, Gheyrefaal) values('" + Tshoql.ToString() + "',N'انواع شغل','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + SqlText(dt.Rows[i][15].ToString().Trim()) + "',N'',N'0',N'0')");
+                            ClsFunction.FunQry(false, "insert into Table_EP_Tarif(  Id, FormName, code_dy, Name, Sharh, Flag, Gheyrefaal) values('" + Tshoql.ToString() + "',N'انواع شغل','" + ClsFunction.code_dy.Trim() + "',N'" + SqlText(dt.Rows[i][15].ToString().Trim()) + "',N'',N'0',N'0')");
                         }
                         else
                         {
@@ -1088,7 +1088,7 @@ namespace Bravara
                         if (dt2.Rows.Count == 0)
                         {
                             NesbatKh = ClsFunction.MaxId("Table_EP_Tarif", TId.Text.Trim(), "");
-                            ClsFunction.FunQry(false, "insert into Table_EP_Tarif(  Id, FormName, code_dy, Name, Sharh, Flag, Gheyrefaal) values('" + NesbatKh.ToString() + "',N'نسبت خانوادگی','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + SqlText(dt.Rows[i][10].ToString().Trim()) + "',N'',N'0',N'0')");
+                            ClsFunction.FunQry(false, "insert into Table_EP_Tarif(  Id, FormName, code_dy, Name, Sharh, Flag, Gheyrefaal) values('" + NesbatKh.ToString() + "',N'نسبت خانوادگی','" + ClsFunction.code_dy.Trim() + "',N'" + SqlText(dt.Rows[i][10].ToString().Trim()) + "',N'',N'0',N'0')");
                         }
                         else
                         {
@@ -1221,7 +1221,7 @@ namespace Bravara
                 {
                     var Filename = Path;
                     DataTable dt = new DataTable();
-                    dt = ClsFunction.FunQry(false, "select CodeKhanevar as 'کد خانوار',Name as 'نام',LastName as 'نام خانوادگی', CodeMelli as 'کد ملی', DateTavallod as 'تاریخ تولد',Jensiat as 'جنسیت',ShShenasname as 'شماره شناسنامه',SerialShenasname as 'سریال شناسنامه',NamePedar as 'نام پدر',NameMadar as 'نام مادر',VaziatTahol as 'وضعیت تاهل',Mobile as 'موبایل',Sarparast as 'سرپرست', (select Name from Table_EP_Tarif where (FormName=N'نسبت خانوادگی' and Id= Table_ER_Khanevar_Afrad.Nesbat and code_dy='"+ClsFunction.code_dy+"'))As 'نسبت',(select Name from Table_EP_Tarif where (FormName=N'مدارک تحصیلی' and Id= Table_ER_Khanevar_Afrad.Tahsilat and code_dy='" + ClsFunction.code_dy + "')) As 'مدرک تحصیلی',Reshteyetahsili as 'رشته تحصیلی',(select Name from Table_EP_Tarif where (FormName=N'انواع شغل' and Id= Table_ER_Khanevar_Afrad.Shoghl and code_dy='" + ClsFunction.code_dy + "'))As 'شغل',(select Khiaban from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'خیابان',(select Kuche from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'کوچه',(select Phone from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'تلفن ثابت',(select Pelak from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'پلاک',(select CodePosti from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'کدپستی',(select Address from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'آدرس',(select Saken from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.ToString().Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'ساکن روستا',Fot as 'فوت شده' ,DateFot as 'تاریخ فوت' from Table_ER_Khanevar_Afrad where  code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' ");
+                    dt = ClsFunction.FunQry(false, "select CodeKhanevar as 'کد خانوار',Name as 'نام',LastName as 'نام خانوادگی', CodeMelli as 'کد ملی', DateTavallod as 'تاریخ تولد',Jensiat as 'جنسیت',ShShenasname as 'شماره شناسنامه',SerialShenasname as 'سریال شناسنامه',NamePedar as 'نام پدر',NameMadar as 'نام مادر',VaziatTahol as 'وضعیت تاهل',Mobile as 'موبایل',Sarparast as 'سرپرست', (select Name from Table_EP_Tarif where (FormName=N'نسبت خانوادگی' and Id= Table_ER_Khanevar_Afrad.Nesbat and code_dy='"+ClsFunction.code_dy+"'))As 'نسبت',(select Name from Table_EP_Tarif where (FormName=N'مدارک تحصیلی' and Id= Table_ER_Khanevar_Afrad.Tahsilat and code_dy='" + ClsFunction.code_dy + "')) As 'مدرک تحصیلی',Reshteyetahsili as 'رشته تحصیلی',(select Name from Table_EP_Tarif where (FormName=N'انواع شغل' and Id= Table_ER_Khanevar_Afrad.Shoghl and code_dy='" + ClsFunction.code_dy + "'))As 'شغل',(select Khiaban from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'خیابان',(select Kuche from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'کوچه',(select Phone from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'تلفن ثابت',(select Pelak from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'پلاک',(select CodePosti from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'کدپستی',(select Address from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'آدرس',(select Saken from Table_ER_Khanevar where code_dy ='" + ClsFunction.code_dy.Trim() + "'and Id=Table_ER_Khanevar_Afrad.CodeKhanevar )As 'ساکن روستا',Fot as 'فوت شده' ,DateFot as 'تاریخ فوت' from Table_ER_Khanevar_Afrad where  code_dy='" + ClsFunction.code_dy.Trim() + "' ");
 
                   
                     CreateExcelFile.CreateExcelDocument(new DataSet { Tables = { dt } }, Filename);

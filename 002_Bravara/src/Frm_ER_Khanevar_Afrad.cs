@@ -177,7 +177,7 @@ namespace Bravara
                 DataTable dt = new DataTable();
                 dt = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName=N'نسبت خانوادگی' and Id= Table_ER_Khanevar_Afrad.Nesbat and code_dy='" + ClsFunction.code_dy + "'))As NesbatTag" +
                     ",(select Name from Table_EP_Tarif where (FormName=N'مدارک تحصیلی' and Id= Table_ER_Khanevar_Afrad.Tahsilat and code_dy='" + ClsFunction.code_dy + "')) As MadarekTag" +
-                    ",(select Name from Table_EP_Tarif where (FormName=N'انواع شغل' and Id= Table_ER_Khanevar_Afrad.Shoghl and code_dy='" + ClsFunction.code_dy + "'))As ShoghlTag from Table_ER_Khanevar_Afrad where CodeKhanevar ='" + CodeKhanevar.ToString().Trim() + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' ");
+                    ",(select Name from Table_EP_Tarif where (FormName=N'انواع شغل' and Id= Table_ER_Khanevar_Afrad.Shoghl and code_dy='" + ClsFunction.code_dy + "'))As ShoghlTag from Table_ER_Khanevar_Afrad where CodeKhanevar ='" + CodeKhanevar.ToString().Trim() + "' and code_dy='" + ClsFunction.code_dy.Trim() + "' ");
                 Dg.DataSource = dt;
                 Dg.RootTable.AllowEdit =Janus.Windows.GridEX.InheritableBoolean.False;
                 if (dgcount == 1)
@@ -255,7 +255,7 @@ namespace Bravara
             {
 
                 DataTable dtcode = new DataTable();
-                dtcode = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar_Afrad where not (Id='" + SqlText(TId.Text.Trim()) + "' and CodeKhanevar='" + CodeKhanevar.ToString().Trim() + "') and CodeMelli='" + SqlText(TCodemelli.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                dtcode = ClsFunction.FunQry(false, "select Id from Table_ER_Khanevar_Afrad where not (Id='" + SqlText(TId.Text.Trim()) + "' and CodeKhanevar='" + CodeKhanevar.ToString().Trim() + "') and CodeMelli='" + SqlText(TCodemelli.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
                 if (dtcode.Rows.Count > 0)
                 {
                     FarsiMessageBox.MsgBox.ShowMessage(0, "کد ملی قبلا ثبت شده است", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
@@ -1042,7 +1042,7 @@ namespace Bravara
         //---------------------- پیوست مدارک ---------------------
         private void PrintToolStripButton_Click(object sender, EventArgs e)
         {
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = this.Text.Trim();
             if (TId.Text.Trim() == "")
             {

@@ -753,7 +753,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
         public void dgshow()
         {
             System.Data.DataTable dt = new System.Data.DataTable();
-            dt = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName='انواع صنف' and Id=Table_ER_Parvane.NoeSenf and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As CodeMelliTag from Table_ER_Parvane where code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' order by Id");
+            dt = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName='انواع صنف' and Id=Table_ER_Parvane.NoeSenf and code_dy='" + ClsFunction.code_dy.Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As CodeMelliTag from Table_ER_Parvane where code_dy='" + ClsFunction.code_dy.Trim() + "' order by Id");
             try
             {
                 Dg.DataSource = null;
@@ -811,7 +811,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             if (r != System.Windows.Forms.DialogResult.Yes) { TName.Focus(); return; }
             if (TId.Enabled == true)
             {
-                ClsFunction.FunQry(false, "insert into Table_ER_Parvane(Id,code_dy,Sharh,NoeSenf,Flag,GheyreFaal,ShomareParvane,Date,Name,LastName) values ('" + ClsFunction.MaxId("Table_ER_Parvane", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoeSenf.Tag.ToString() + "','0','" + ChGheyrefaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomareParvane.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
+                ClsFunction.FunQry(false, "insert into Table_ER_Parvane(Id,code_dy,Sharh,NoeSenf,Flag,GheyreFaal,ShomareParvane,Date,Name,LastName) values ('" + ClsFunction.MaxId("Table_ER_Parvane", TId.Text.Trim(), "") + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoeSenf.Tag.ToString() + "','0','" + ChGheyrefaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomareParvane.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
                 Sharh_Save_Delete();
                 ClsFunction.Amalkard(ClsFunction.IdKarbar, ClsFunction.MiladiToShamsi(Classfrm.dRemoteDate.Year.ToString(), Classfrm.dRemoteDate.Month.ToString(), Classfrm.dRemoteDate.Day.ToString()), Classfrm.dRemoteDate.Hour.ToString() + ":" + Classfrm.dRemoteDate.Minute.ToString() + ":" + Classfrm.dRemoteDate.Second, "ثبت", "دهیاری", this.Text.Trim(), "کد:" + (Convert.ToInt32(ClsFunction.MaxId("Table_ER_Parvane", TId.Text.Trim(), "")) - 1) + "," + Sharh_save_delete, "");
                 Sharh_save_delete = "";
@@ -1040,7 +1040,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             if (TLastName.Text.Trim() != "")
             {
                 System.Data.DataTable dt = new System.Data.DataTable();
-                dt = ClsFunction.FunQry(false, " select CodeMelli,Name,Id,LastName,CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + ClsFunction.toPersianSQL(TLastName.Text.Trim()) + "%' and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'");
+                dt = ClsFunction.FunQry(false, " select CodeMelli,Name,Id,LastName,CodeKhanevar from Table_ER_Khanevar_Afrad where LastName like N'%" + ClsFunction.toPersianSQL(TLastName.Text.Trim()) + "%' and code_dy='" + ClsFunction.code_dy.Trim() + "'");
                 if (dt.Rows.Count == 1)
                 {
                     TCodeMelli.Text = dt.Rows[dt.Rows.Count - 1]["CodeMelli"].ToString();
@@ -1151,7 +1151,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
                 return;
             }
 
-            dtr = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName='انواع صنف' and Id=Table_ER_Parvane.NoeSenf and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.ToString().Trim() + "'))As CodeMelliTag from Table_ER_Parvane where   Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
+            dtr = ClsFunction.FunQry(false, "select *,(select Name from Table_EP_Tarif where (FormName='انواع صنف' and Id=Table_ER_Parvane.NoeSenf and code_dy='" + ClsFunction.code_dy.Trim() + "'))As NoeTag,(select Name from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "') )As NameTag,(select LastName from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As LastNameTag,(select CodeMelli from Table_ER_Khanevar_Afrad where (CodeKhanevar=Table_ER_Parvane.LastName and Id= Table_ER_Parvane.Name and code_dy='" + ClsFunction.code_dy.Trim() + "'))As CodeMelliTag from Table_ER_Parvane where   Id='" + SqlText(TId.Text.Trim()) + "' and code_dy='" + ClsFunction.code_dy + "'");
             if (dtr.Rows.Count > 0)
             {
                 TCodeMelli.Text = dtr.Rows[dtr.Rows.Count - 1]["CodeMelliTag"].ToString();
@@ -1285,7 +1285,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
         private void toolStripButton1_Click(object sender, System.EventArgs e)
         {
 
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = this.Text.Trim();
             if (TId.Text.Trim() == "")
             {
@@ -1323,7 +1323,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
             idafradForZamayem = ClsFunction.MaxId("Table_ER_Parvane", TId.Text.Trim(), "");
 
 
-            ClsFunction.FunQry(false, " insert into Table_ER_Parvane(Id,code_dy,Sharh,NoeSenf,Flag,GheyreFaal,ShomareParvane,Date,Name,LastName) values ('" + idafradForZamayem + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoeSenf.Tag.ToString() + "','0','" + ChGheyrefaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomareParvane.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
+            ClsFunction.FunQry(false, " insert into Table_ER_Parvane(Id,code_dy,Sharh,NoeSenf,Flag,GheyreFaal,ShomareParvane,Date,Name,LastName) values ('" + idafradForZamayem + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + TNoeSenf.Tag.ToString() + "','0','" + ChGheyrefaal.Checked + "',N'" + ClsFunction.toPersianSQL(TShomareParvane.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TDate.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TName.Tag.ToString()) + "',N'" + ClsFunction.toPersianSQL(TLastName.Tag.ToString()) + "')");
 
             TId.Text = idafradForZamayem;
             TId.Enabled = false;

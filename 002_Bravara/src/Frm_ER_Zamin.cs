@@ -43,7 +43,7 @@ namespace Bravara
         {
             ClsFunction.FunQry(false, "insert into Table_ER_Zamin(Id,code_dy,Sharh,Masahat,Address,Shomal,Jonub,Sharg,Gharb,NoeZamin,Karbari,Chah,Sanad,Flag,Name,LastName) values ('"
                 + ClsFunction.MaxId("Table_ER_Zamin", TId.Text.Trim(), "") + "','"
-                + ClsFunction.code_dy.ToString().Trim() + "',N'"
+                + ClsFunction.code_dy.Trim() + "',N'"
                 + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','"
                 + masahat + "',N'"
                 + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "',N'"
@@ -265,7 +265,7 @@ namespace Bravara
             {
                 ClsFunction.FunQry(false, "insert into Table_ER_Zamin(Id,code_dy,Sharh,Masahat,Address,Shomal,Jonub,Sharg,Gharb,NoeZamin,Karbari,Chah,Sanad,Flag,Name,LastName,CodeBoluk,CodeZirBoluk, ShPelak,Bakh,Gatae,Hoze) values ('"
                     + ClsFunction.MaxId("Table_ER_Zamin", TId.Text.Trim(), "") + "','"
-                    + ClsFunction.code_dy.ToString().Trim() + "',N'"
+                    + ClsFunction.code_dy.Trim() + "',N'"
                     + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "',N'"
                     + masahat + "',N'"
                     + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "',N'"
@@ -1019,7 +1019,7 @@ namespace Bravara
 
         private void toolStripButton1_Click(object sender, EventArgs e)
         {
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = this.Text.Trim();
             if (TId.Text.Trim() == "")
             {
@@ -1044,7 +1044,7 @@ namespace Bravara
             idafradForZamayem = ClsFunction.MaxId("Table_ER_Zamin", TId.Text.Trim(), "");
             ClsFunction.FunQry(false, "insert into Table_ER_Zamin(Id,code_dy,Sharh,Masahat,Address,Shomal,Jonub,Sharg,Gharb,NoeZamin,Karbari,Chah,Sanad,Flag,Name,LastName,CodeBoluk,CodeZirBoluk,ShPelak,Bakh,Gatae,Hoze) values ('"
                 + idafradForZamayem + "','"
-                + ClsFunction.code_dy.ToString().Trim() + "',N'"
+                + ClsFunction.code_dy.Trim() + "',N'"
                 + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "',N'"
                 + masahat + "',N'"
                 + ClsFunction.toPersianSQL(TAddress.Text.Trim()) + "',N'"

@@ -130,7 +130,7 @@ namespace Bravara
                     // On an empty table max(Id) still returns one row, holding DBNull. Its
                     // ToString() is "", so Convert.ToInt32 throws and the catch falls back to "1".
                     // If the maximum is 4, the new Id is "5".
-                    dt = ClsFunction.FunQry(false, "select max(Id) from Table_ER_Zamin_Chah where code_dy='" + ClsFunction.code_dy.ToString().Trim() + "' and CodeZamin='" + CodeZamin.ToString().Trim() + "'");
+                    dt = ClsFunction.FunQry(false, "select max(Id) from Table_ER_Zamin_Chah where code_dy='" + ClsFunction.code_dy.Trim() + "' and CodeZamin='" + CodeZamin.ToString().Trim() + "'");
                     if (dt.Rows.Count > 0)
                     {
                         try
@@ -149,7 +149,7 @@ namespace Bravara
                     // Checkbox values are written as the strings "True" or "False". New rows
                     // always start with Flag '0', which means not open for editing.
                     ClsFunction.FunQry(false, "insert into Table_ER_Zamin_Chah(Id,code_dy,CodeZamin,DateHafr,DateHafrP,Omg,OmgP,Makan,Sharh,GheyreFaal,Parvane,SharhP,ShParvane,PayanKar,Flag) values ('" +
-                       Id.ToString().Trim() + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(CodeZamin.ToString().Trim()) + "','" + SqlText(TDateHafr.Text.Trim()) + "',N'" +
+                       Id.ToString().Trim() + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(CodeZamin.ToString().Trim()) + "','" + SqlText(TDateHafr.Text.Trim()) + "',N'" +
                         ClsFunction.toPersianSQL(TDateHafrP.Text.Trim()) + "','" + SqlText(TOmg.Text.Trim()) + "','" + SqlText(TOmgP.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TMakan.Text.Trim()) + 
                         "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + ChGheyrefaal.Checked + "','" + ChParvane.Checked + "',N'" +
                         ClsFunction.toPersianSQL(TSharhP.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TShParvane.Text.Trim()) + "','" + ChPayankar.Checked + 
@@ -422,7 +422,7 @@ namespace Bravara
 
         private void toolStripButton1_Click(object sender, EventArgs e)
         {
-            set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            set_data.code_dy = ClsFunction.code_dy.Trim();
             set_data.FrmName = "مشخصات چاه";
             // Neither button is enabled only for a new, unsaved entry, so there is no record code
             // to attach to yet.
@@ -457,7 +457,7 @@ namespace Bravara
         public void CreateCodeForZamayem()
         {
             ClsFunction.FunQry(false, "insert into Table_ER_Zamin_Chah(Id,code_dy,CodeZamin,DateHafr,DateHafrP,Omg,OmgP,Makan,Sharh,GheyreFaal,Parvane,SharhP,ShParvane,PayanKar,Flag) values ('" +
-                      1 + "','" + ClsFunction.code_dy.ToString().Trim() + "',N'" + ClsFunction.toPersianSQL(CodeZamin.ToString().Trim()) + "','" + SqlText(TDateHafr.Text.Trim()) + "',N'" +
+                      1 + "','" + ClsFunction.code_dy.Trim() + "',N'" + ClsFunction.toPersianSQL(CodeZamin.ToString().Trim()) + "','" + SqlText(TDateHafr.Text.Trim()) + "',N'" +
                       ClsFunction.toPersianSQL(TDateHafrP.Text.Trim()) + "','" + SqlText(TOmg.Text.Trim()) + "','" + SqlText(TOmgP.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TMakan.Text.Trim()) +
                       "',N'" + ClsFunction.toPersianSQL(TSharh.Text.Trim()) + "','" + ChGheyrefaal.Checked + "','" + ChParvane.Checked + "',N'" +
                       ClsFunction.toPersianSQL(TSharhP.Text.Trim()) + "',N'" + ClsFunction.toPersianSQL(TShParvane.Text.Trim()) + "','" + ChPayankar.Checked +

@@ -1112,7 +1112,7 @@ namespace Bravara
 
         private void toolStripButton1_Click(object sender, EventArgs e)
         {
-            set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            set_data.code_dy = ClsFunction.code_dy.Trim();
             set_data.FrmName = "اطلاعات سند";
             if (DeleteButton.Enabled == false && EditButton.Enabled == false && Dg.DataSource == null)
             {

@@ -36,7 +36,7 @@ namespace Bravara
             System.Data.SqlClient.SqlDataAdapter da = new System.Data.SqlClient.SqlDataAdapter(
                 "select Id,ShParvane,DateS,noeparvane,nameMalek,FamilMalek,ShMeli from H_Table_Parvane where code_dy=@code_dy order by Id",
                 ClsFunction.ParvaneInInternet ? ClsFunction.ConEnternet : ClsFunction.con);
-            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString().Trim());
+            da.SelectCommand.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.Trim());
             da.Fill(dt);
             Dg.DataSource = dt;
         }

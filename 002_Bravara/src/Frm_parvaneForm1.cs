@@ -679,7 +679,7 @@ namespace Bravara
         }
         private void BtnMohasebe_Click(object sender, EventArgs e)
         {
-            Miritor.set_data.code_dy = ClsFunction.code_dy.ToString().Trim();
+            Miritor.set_data.code_dy = ClsFunction.code_dy.Trim();
             Miritor.set_data.FrmName = comboBox1.Text.Trim();
 
             if (TId.Text.Trim() == "")
