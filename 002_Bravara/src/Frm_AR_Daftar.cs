@@ -102,37 +102,37 @@ namespace Bravara
 			DataTable Dt = new DataTable();
 			
 
-			string azd1 = "";
-            string azd2 = "";
-            string azd3 = "";
-            string azd4 = "";
-            string azd5 = "";
+			string shartDateDaryaft = "";
+            string shartDateKolli = "";
+            string shartDateMohasebe = "";
+            string shartTDate2 = "";
+            string shartDateAvarez = "";
 
 			if (TAzdate.Text.Trim() != "" && TTadate.Text.Trim() != "")
 			{
-                azd1 = @"  and DateDaryaft>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateDaryaft<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd2 = @" and DateKolli>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateKolli<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd3 = @"  and DateMohasebe>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateMohasebe<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd4 = @" and  TDate2>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and TDate2<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd5 = @" and  DateAvarez>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateAvarez<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateDaryaft = @"  and DateDaryaft>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateDaryaft<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateKolli = @" and DateKolli>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateKolli<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateMohasebe = @"  and DateMohasebe>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateMohasebe<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartTDate2 = @" and  TDate2>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and TDate2<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateAvarez = @" and  DateAvarez>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' and DateAvarez<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
 
             }
             if (TAzdate.Text.Trim() != "" && TTadate.Text.Trim() == "")
             {
-                azd1 = @"  and DateDaryaft>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
-                azd2 = @" and DateKolli>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
-                azd3 = @"  and DateMohasebe>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
-                azd4 = @" and  TDate2>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' ";
-                azd5 = @" and  DateAvarez>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
+                shartDateDaryaft = @"  and DateDaryaft>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
+                shartDateKolli = @" and DateKolli>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
+                shartDateMohasebe = @"  and DateMohasebe>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
+                shartTDate2 = @" and  TDate2>='" + TAzdate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateAvarez = @" and  DateAvarez>='" + TAzdate.Text.Trim().Replace("'", "''") + @"'  ";
 
             }
             if (TAzdate.Text.Trim() == "" && TTadate.Text.Trim() != "")
             {
-                azd1 = @"   and DateDaryaft<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd2 = @"  and DateKolli<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd3 = @"   and DateMohasebe<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd4 = @"  and TDate2<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
-                azd5 = @"  and DateAvarez<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateDaryaft = @"   and DateDaryaft<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateKolli = @"  and DateKolli<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateMohasebe = @"   and DateMohasebe<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartTDate2 = @"  and TDate2<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
+                shartDateAvarez = @"  and DateAvarez<='" + TTadate.Text.Trim().Replace("'", "''") + @"' ";
 
             }
 
@@ -150,25 +150,25 @@ namespace Bravara
             }
             string strqry2 = "";
             strqry2 = @" select '2' as IdTartib,Id,'4' as Noe,SharheDarftar4 as Tozihat,(-1 * Talab )as mande, DateDaryaft as Date1,'0' as MablaghAvarez1,Talab as MablaghDaryaft1,ShomareFish as shomare1,N'اول دوره دریافت عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"' and Id=Table_AR_Avaledore.Avarez)as nvarchar(150)) as sharh1 ";
-            strqry2 = strqry2 + " from Table_AR_Avaledore where " + st1 + @"   code_dy='" + ClsFunction.code_dy + @"'    and Talab<>'0' " + azd1 + @" ";
+            strqry2 = strqry2 + " from Table_AR_Avaledore where " + st1 + @"   code_dy='" + ClsFunction.code_dy + @"'    and Talab<>'0' " + shartDateDaryaft + @" ";
             strqry2 = strqry2 + @" union  ";
             strqry2 = strqry2 + @" select '1' as IdTartib,Id,'1' as Noe,SharheDarftar1 as Tozihat, Talab as mande,  DateKolli as Date1,Talab as MablaghAvarez1,'0' as MablaghDaryaft1,'' as shomare1,'اول دوره بابت عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"' and Id=Table_AR_Avaledore.Avarez)as nvarchar(150)) as sharh1  ";
-            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"   code_dy='" + ClsFunction.code_dy + @"'   and Talab<>'0' " + azd2 + @"  ";
+            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"   code_dy='" + ClsFunction.code_dy + @"'   and Talab<>'0' " + shartDateKolli + @"  ";
             strqry2 = strqry2 + @" union  ";
             strqry2 = strqry2 + @" select '2' as IdTartib,Id,'2' as Noe,SharheDarftar2 as Tozihat,(  -cast(Bedehi as bigint))as mande,  DateKolli as Date1,'0' as MablaghAvarez1,Bedehi as MablaghDaryaft1,'' as shomare1,N'اول دوره بدهی دهیاری عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"' and Id=Table_AR_Avaledore.Avarez)as nvarchar(150)) as sharh1  ";
-            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"    code_dy='" + ClsFunction.code_dy + @"' and Bedehi<>'0'  " + azd2 + @"  ";
+            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"    code_dy='" + ClsFunction.code_dy + @"' and Bedehi<>'0'  " + shartDateKolli + @"  ";
             strqry2 = strqry2 + @" union  ";
             strqry2 = strqry2 + @" select '2' as IdTartib,Id,'3' as Noe,SharheDarftar3 as Tozihat, Bedehi as mande,  DateDaryaft as Date1,'0' as MablaghAvarez1,(-1 * Bedehi ) as MablaghDaryaft1,ShomareFish as shomare1,N'اول دوره پرداخت بدهی دهیاری عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"' and Id=Table_AR_Avaledore.Avarez)as nvarchar(150)) as sharh1  ";
-            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"    code_dy='" + ClsFunction.code_dy + @"'   and Bedehi<>'0'  " + azd1 + @"  ";
+            strqry2 = strqry2 + " from Table_AR_Avaledore where  " + st1 + @"    code_dy='" + ClsFunction.code_dy + @"'   and Bedehi<>'0'  " + shartDateDaryaft + @"  ";
             strqry2 = strqry2 + @" union  ";
             strqry2 = strqry2 + @" select '5' as IdTartib,IdGabz as Id,'5' as Noe,SharheDaftarAvarez as Tozihat,( MablaghAvarez  + Moavaghe - Takhfif + isnull(ArzeshAfzode,0))as mande,   (select DateMohasebe from Table_AR_Mohasebe where Id=Table_AR_Mohasebe_ZirList.IdMohasebe and code_dy='" + ClsFunction.code_dy + @"') as Date1,( MablaghAvarez + Moavaghe -  Takhfif ) as MablaghAvarez1, '0' as MablaghDaryaft1,(cast((select REPLACE (DateMohasebe,'/','') from Table_AR_Mohasebe where Id=Table_AR_Mohasebe_ZirList.IdMohasebe and code_dy='" + ClsFunction.code_dy + @"') as nvarchar(10))+cast (IdKanevar as nvarchar(10))+ cast (IdAfrad as nvarchar(10))+ cast (IdGabz as nvarchar(10))) as shomare1,'محاسبه عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"' and Id in (select IdAvarez from Table_AR_Mohasebe where Id=Table_AR_Mohasebe_ZirList.IdMohasebe and code_dy='" + ClsFunction.code_dy + @"' ))as nvarchar(150)) as sharh1 ";
-            strqry2 = strqry2 + " from Table_AR_Mohasebe_ZirList where " + sta1 + @"  code_dy='" + ClsFunction.code_dy + @"' and IdMohasebe in (select Id from Table_AR_Mohasebe where code_dy='" + ClsFunction.code_dy + @"' " + azd3 + @" ) ";
+            strqry2 = strqry2 + " from Table_AR_Mohasebe_ZirList where " + sta1 + @"  code_dy='" + ClsFunction.code_dy + @"' and IdMohasebe in (select Id from Table_AR_Mohasebe where code_dy='" + ClsFunction.code_dy + @"' " + shartDateMohasebe + @" ) ";
             strqry2 = strqry2 + @" union ";
             strqry2 = strqry2 + @" select '6' as IdTartib,Id,'6' as Noe,TSharh2 as Tozihat,( TMabkol2 - (select isnull( sum( Mablagh),0) from Table_Avarez_Daryaft where IdAvarez =Table_AR_MohasebeFardiParvane.Id and TAvarez=Table_AR_MohasebeFardiParvane.Avarez and code_dy='" + ClsFunction.code_dy + @"') )as mande,  TDate2 as Date1, TMabkol2 as MablaghAvarez1, (select isnull( sum( Mablagh),0) from Table_Avarez_Daryaft where code_dy='" + ClsFunction.code_dy + @"' and IdAvarez =Table_AR_MohasebeFardiParvane.Id  and TAvarez=Table_AR_MohasebeFardiParvane.Avarez)  as MablaghDaryaft1,REPLACE(TDate2, '/', '') + cast (CodeKhanevar as nvarchar(10))+ cast (IdShaksh as nvarchar(10))+ cast (Id as nvarchar(10)) as shomare1,'محاسبه عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"'  and Id=Table_AR_MohasebeFardiParvane.Avarez )as nvarchar(150)) as sharh1  ";
-            strqry2 = strqry2 + " from Table_AR_MohasebeFardiParvane where " + st2 + @"    code_dy='" + ClsFunction.code_dy + @"' " + azd4 + @"   ";
+            strqry2 = strqry2 + " from Table_AR_MohasebeFardiParvane where " + st2 + @"    code_dy='" + ClsFunction.code_dy + @"' " + shartTDate2 + @"   ";
 			strqry2 = strqry2 + @" union ";
 			strqry2 = strqry2 + @" select '6' as IdTartib,Id,'6' as Noe,Sharh as Tozihat,( Mab-Takhpiph - (select isnull( sum( Mablagh),0) from Table_Avarez_Daryaft where IdAvarez =Table_AR_MohasebeFardi.Id  and TAvarez=Table_AR_MohasebeFardi.Avarez  and code_dy='" + ClsFunction.code_dy + @"')  )as mande,  DateAvarez as Date1, Mab-Takhpiph as MablaghAvarez1, (select isnull( sum( Mablagh),0) from Table_Avarez_Daryaft where IdAvarez =Table_AR_MohasebeFardi.Id  and TAvarez=Table_AR_MohasebeFardi.Avarez  and code_dy='" + ClsFunction.code_dy + @"')  as MablaghDaryaft1,REPLACE(DateAvarez, '/', '') + cast (CodeKhanevar as nvarchar(10))+ cast (IdShaksh as nvarchar(10))+ cast (Id as nvarchar(10)) as shomare1,'محاسبه عوارض'+' '+cast((select Name from Table_AR_M_Avarez where  code_dy='" + ClsFunction.code_dy + @"'  and Id=Table_AR_MohasebeFardi.Avarez )as nvarchar(150)) as sharh1  ";
-			strqry2 = strqry2 + " from Table_AR_MohasebeFardi where " + st2 + @"    code_dy='" + ClsFunction.code_dy + @"' " + azd5 + @"  order by IdTartib,Date1 ";
+			strqry2 = strqry2 + " from Table_AR_MohasebeFardi where " + st2 + @"    code_dy='" + ClsFunction.code_dy + @"' " + shartDateAvarez + @"  order by IdTartib,Date1 ";
 
 			Dt = ClsFunction.FunQry(false, strqry2);
 
