@@ -372,8 +372,8 @@ namespace Bravara
             // The barcode text is the bill identifier followed by the payment code, encoded as
             // CODE128 with the text shown below the bars.
             BarcodeLib.Barcode b = new BarcodeLib.Barcode();
-            int intHeight = 300;
-            int intWidth = 150;
+            int intWidth = 300;
+            int intHeight = 150;
 
             b.Alignment = BarcodeLib.AlignmentPositions.CENTER;
             BarcodeLib.TYPE type = BarcodeLib.TYPE.UNSPECIFIED;
@@ -382,7 +382,7 @@ namespace Bravara
             b.LabelPosition = BarcodeLib.LabelPositions.BOTTOMCENTER;
             System.Drawing.Image img;
 
-            img = new Bitmap(b.Encode(type, Shpardakt + ShPay, this.ForeColor, this.BackColor, intHeight, intWidth));
+            img = new Bitmap(b.Encode(type, Shpardakt + ShPay, this.ForeColor, this.BackColor, intWidth, intHeight));
             // The image is written under a Temporary folder in the current working directory. That
             // folder must already exist for Save to succeed.
             img.Save(System.IO.Path.Combine(System.IO.Directory.GetCurrentDirectory(), "Temporary", "a.bmp"));
