@@ -211,15 +211,15 @@ namespace Bravara
         // The barcode text is baze followed by baze1. It is drawn as CODE128, 300 by 150 pixels,
         // in the form's colours.
         BarcodeLib.Barcode barcod = new BarcodeLib.Barcode();
-        int widthq = 300;
-        int Height = 150;
+        int width = 300;
+        int height = 150;
         barcod.Alignment = BarcodeLib.AlignmentPositions.CENTER;
         BarcodeLib.TYPE type1 = BarcodeLib.TYPE.UNSPECIFIED;
 
         type1 = BarcodeLib.TYPE.CODE128;
         barcod.LabelPosition = BarcodeLib.LabelPositions.BOTTOMCENTER; // برای عدم نمایش مقدار بارکد به زیر آن نظر دهید
         System.Drawing.Bitmap bmp = new Bitmap(barcod.Encode(type1, baze + baze1, this.ForeColor,
-        this.BackColor, widthq, Height));
+        this.BackColor, width, height));
         // The Temporary folder is resolved against the current directory, not the executable's
         // folder. If the save or the read-back fails, the method returns before the report is
         // shown.
