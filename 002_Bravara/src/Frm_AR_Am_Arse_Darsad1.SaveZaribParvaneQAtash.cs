@@ -118,9 +118,7 @@ namespace Bravara
 												if (flag13)
 												{
 													DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-													DialogResult dialogResult2 = dialogResult;
-													DialogResult dialogResult3 = dialogResult2;
-													if (dialogResult3 != DialogResult.Yes)
+													if (dialogResult != DialogResult.Yes)
 													{
 														((Control)this.Co2).Focus();
 														return;
@@ -303,9 +301,7 @@ namespace Bravara
 									if (flag10)
 									{
 										DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-										DialogResult dialogResult2 = dialogResult;
-										DialogResult dialogResult3 = dialogResult2;
-										if (dialogResult3 != DialogResult.Yes)
+										if (dialogResult != DialogResult.Yes)
 										{
 											((Control)this.CoKA).Focus();
 											return;
