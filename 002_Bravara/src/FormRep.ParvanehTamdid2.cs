@@ -124,11 +124,10 @@ namespace Bravara
                 //**************Barcode
                 BarcodeWriter qrcode = new BarcodeWriter();
                 qrcode.Format = BarcodeFormat.QR_CODE;
-                ZXing.BarcodeWriter heavyDutyWriter = qrcode;
                 // The QR code encodes the verification page address with this village code and Id.
                 // A reader of the printed code can only open the matching permit if both values
                 // are present in the query string.
-                Image image2 = heavyDutyWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=7&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
+                Image image2 = qrcode.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=7&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id);
                 Bitmap bitmap2 = new Bitmap(image2);
                 // The Temporary folder under the current directory must already exist. Save sits
                 // outside the try, so a missing folder throws instead of returning. Every print

@@ -123,11 +123,10 @@ namespace Bravara
 
             var QrCodeWriter = new BarcodeWriter();
             QrCodeWriter.Format = BarcodeFormat.QR_CODE;
-            var BarcodeWriter = QrCodeWriter;
             // The QR encodes a lookup URL built from the village code and the permit Id. This lets
             // a printed certificate be checked against the record. Noe=8 is passed as a fixed
             // value.
-            var image = BarcodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=8&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id + "");
+            var image = QrCodeWriter.Write("http://203.0.113.25:810/FormJame/Frm_ReportPS.aspx?Noe=8&code_dy=" + ClsFunction.code_dy.Trim() + "&Id=" + Id + "");
             Bitmap qrcode = new Bitmap(image);
             // The Temporary folder under the current directory must exist. Save runs outside the
             // try below, so a missing folder throws here rather than returning quietly.

@@ -93,11 +93,10 @@ namespace Bravara
 
             sqlda103.Fill(p.Tables["H_Table_Parvane7"]);
 
-            ZXing.BarcodeWriter barcodeWriter1 = new ZXing.BarcodeWriter();
+            ZXing.BarcodeWriter barcodeWriter = new ZXing.BarcodeWriter();
 
-            barcodeWriter1.Format = ZXing.BarcodeFormat.QR_CODE;
+            barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE;
 
-            ZXing.BarcodeWriter barcodeWriter = barcodeWriter1;
 
             // When Id is "0", no barcode, signers or image are loaded. The report still binds to
             // the permit tables filled above.
