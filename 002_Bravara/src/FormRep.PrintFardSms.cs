@@ -33,13 +33,12 @@ namespace Bravara
             Report.RptAvarez rptAvarez = new Report.RptAvarez();
 
             calriro.rep_set.seting(rptAvarez);
-            Report.RptAvarez rv = rptAvarez;
 
 
             // This formula is built by concatenating the raw arguments into the report's filter,
             // unlike the queries below, which bind them as @p0..@p3. CodeListAvarez is trimmed
             // here and in the query, so the report rows and the amount read below match.
-            rv.RecordSelectionFormula = "{Table_AR_Mohasebe_ZirList.code_dy}='" + Iddehyari + "'  and {Table_AR_Mohasebe_ZirList.IdMohasebe}=" + CodeListAvarez.Trim() + " and {Table_AR_Mohasebe_ZirList.Id}=" + CodeZirlistAvarez + " and {Table_AR_Mohasebe.IdAvarez}=" + NoeAvarez + "";
+            rptAvarez.RecordSelectionFormula = "{Table_AR_Mohasebe_ZirList.code_dy}='" + Iddehyari + "'  and {Table_AR_Mohasebe_ZirList.IdMohasebe}=" + CodeListAvarez.Trim() + " and {Table_AR_Mohasebe_ZirList.Id}=" + CodeZirlistAvarez + " and {Table_AR_Mohasebe.IdAvarez}=" + NoeAvarez + "";
             rptAvarez.SetParameterValue("POstan", Classfrm.OstanName);
             rptAvarez.SetParameterValue("PBakhsh", Classfrm.BakhshName);
             rptAvarez.SetParameterValue("PDehestan", Classfrm.DehestanName);
