@@ -67,11 +67,10 @@ namespace Bravara
             {
                 path = fDialog.FileName;
 
-                string filee = path;
                 try
                 {
                     var set = ClsFunction.GetDataSetFromJanusGridEx(Dg, "");
-                    CreateExcelFile.CreateExcelDocument(set, filee);  
+                    CreateExcelFile.CreateExcelDocument(set, path);  
                 }
                 
                 catch (Exception ex)

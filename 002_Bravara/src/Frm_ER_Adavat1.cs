@@ -661,8 +661,7 @@ namespace Bravara
                 savelocation = savefil.FileName;
                 try
                 {
-                    string path = savelocation;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), path);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), savelocation);
                 }
                 catch (Exception ex)
                 {

@@ -755,8 +755,7 @@ namespace Bravara
                 Path = Saving.FileName;
                 try
                 {
-                    var Filename = Path;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), Filename);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), Path);
                 }
                 catch (Exception)
                 {
@@ -1181,8 +1180,7 @@ namespace Bravara
                 Path = Saving.FileName;
                 try
                 {
-                    var Filename = Path;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), Filename);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), Path);
                 }
                 catch (Exception)
                 {

@@ -1019,8 +1019,7 @@ namespace Bravara
 
                 try
                 {
-                    string FileN = fileName;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""),FileN);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""),fileName);
 
                 }
                 catch (Exception) { return; }

@@ -1251,8 +1251,7 @@ public class Frm_ER_Parvane : System.Windows.Forms.Form
 
                 try
                 {
-                    string f = FileName;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), f);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), FileName);
                    
                 }
                 catch (System.Exception)

@@ -140,8 +140,7 @@ namespace Bravara
                 strFilePath = saveFileDialog1.FileName;
                 try
                 {
-                    string strExcelPath = strFilePath;
-                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), strExcelPath);
+                    CreateExcelFile.CreateExcelDocument(ClsFunction.GetDataSetFromJanusGridEx(Dg, ""), strFilePath);
                 }
                 catch (System.Exception)
                 {
