@@ -224,7 +224,7 @@ namespace Bravara
 
 
 
-            DataTable DataTable = new DataTable();
+            DataTable dtMohasebe = new DataTable();
 
 
             // The first column is the bill line's net amount: fee plus arrears, minus discount,
@@ -234,7 +234,7 @@ namespace Bravara
             cmdMohasebe.Parameters.AddWithValue("@IdMohasebe", CodeListAvarez.Trim());
             cmdMohasebe.Parameters.AddWithValue("@Id", CodeZirlistAvarez ?? "");
             cmdMohasebe.Parameters.AddWithValue("@IdAvarez", NoeAvarez ?? "");
-            DataTable = GetTable(cmdMohasebe);
+            dtMohasebe = GetTable(cmdMohasebe);
             string SumAvarez = "0";
             double ArzeshLia = 0;
            
@@ -243,7 +243,7 @@ namespace Bravara
             double DarsadarzeshLia_eslahi = 0;
             // With no matching bill line, SumAvarez stays "0" and AzDate stays empty. The empty
             // date then matches no rate row, and the percentage stays 0.
-            if (DataTable.Rows.Count > 0)
+            if (dtMohasebe.Rows.Count > 0)
             {
                 // The rate only applies when this fee type exists for the village with Arzesh set
                 // to '1'. Otherwise ArzeshLia stays 0 in the sum below.
@@ -253,8 +253,8 @@ namespace Bravara
                 if (dtx.Rows.Count > 0)
                 {
                     SqlCommand cmdArzesh = new SqlCommand(" SELECT malyat,avarez  from arzesh_seting  where  date_as <=@AzDate and   date_ta >=@TaDate  and    rtrim( ltrim(code_a))+'/'+ rtrim(ltrim(code_sh))+'/'+ rtrim(ltrim(code_b)) +'/'+ rtrim(ltrim(code_da)) +'/'+ rtrim(ltrim(code_dy))  =@code_dy ", ClsFunction.con);
-                    cmdArzesh.Parameters.AddWithValue("@AzDate", DataTable.Rows[0]["AzDate"].ToString().Trim());
-                    cmdArzesh.Parameters.AddWithValue("@TaDate", DataTable.Rows[0]["TaDate"].ToString().Trim());
+                    cmdArzesh.Parameters.AddWithValue("@AzDate", dtMohasebe.Rows[0]["AzDate"].ToString().Trim());
+                    cmdArzesh.Parameters.AddWithValue("@TaDate", dtMohasebe.Rows[0]["TaDate"].ToString().Trim());
                     cmdArzesh.Parameters.AddWithValue("@code_dy", ClsFunction.code_dy.ToString());
                     dtx = GetTable(cmdArzesh);
                     // The percentage is the sum of the two rate columns. Both must be read from
@@ -266,10 +266,10 @@ namespace Bravara
                 // and credit get no charge, and the result is rounded to whole units. For example,
                 // 1,000,000 at 9 adds 90,000.
                 SqlCommand cmdSum = new SqlCommand(" select  ( a.MablaghAvarez  + a.Moavaghe -  a.Takhfif + a.BedehiGabli  - a.TalabGabli )+round(( a.MablaghAvarez  + a.Moavaghe - a.Takhfif )*"+ArzeshLia+"/100,0) as SumMablagh    FROM            Table_AR_Mohasebe AS b INNER JOIN  Table_AR_Mohasebe_ZirList AS a ON b.code_dy = a.code_dy AND b.Id = a.IdMohasebe INNER JOIN      Table_AR_M_Avarez ON b.IdAvarez = Table_AR_M_Avarez.Id AND b.code_dy = Table_AR_M_Avarez.code_dy  where       Table_AR_M_Avarez.Name = N'عوارض جمع آوری زباله' and   b.AzDate>=@AzDate  and  b.TaDate<=@TaDate  and   a.IdAfrad=@IdAfrad  and  a.IdKanevar=@IdKanevar  and   a.code_dy=@code_dy   ", ClsFunction.con);
-                cmdSum.Parameters.AddWithValue("@AzDate", DataTable.Rows[0]["AzDate"].ToString().Trim());
-                cmdSum.Parameters.AddWithValue("@TaDate", DataTable.Rows[0]["TaDate"].ToString().Trim());
-                cmdSum.Parameters.AddWithValue("@IdAfrad", DataTable.Rows[0]["IdAfrad"].ToString().Trim());
-                cmdSum.Parameters.AddWithValue("@IdKanevar", DataTable.Rows[0]["IdKanevar"].ToString().Trim());
+                cmdSum.Parameters.AddWithValue("@AzDate", dtMohasebe.Rows[0]["AzDate"].ToString().Trim());
+                cmdSum.Parameters.AddWithValue("@TaDate", dtMohasebe.Rows[0]["TaDate"].ToString().Trim());
+                cmdSum.Parameters.AddWithValue("@IdAfrad", dtMohasebe.Rows[0]["IdAfrad"].ToString().Trim());
+                cmdSum.Parameters.AddWithValue("@IdKanevar", dtMohasebe.Rows[0]["IdKanevar"].ToString().Trim());
                 cmdSum.Parameters.AddWithValue("@code_dy", Iddehyari ?? "");
                 dt2 = GetTable(cmdSum);
                 if (dt2.Rows.Count > 0)
@@ -277,8 +277,8 @@ namespace Bravara
                         DarsadarzeshLia_eslahi = ClsFunction.Val(dt2.Rows[0][0].ToString());
                 }
                 // The printed amount is read here from the first query.
-                SumAvarez = ClsFunction.Val(DataTable.Rows[0][0].ToString()).ToString();
-                AzDate = DataTable.Rows[0][1].ToString();
+                SumAvarez = ClsFunction.Val(dtMohasebe.Rows[0][0].ToString()).ToString();
+                AzDate = dtMohasebe.Rows[0][1].ToString();
             }
 
 
