@@ -47,7 +47,7 @@ namespace Bravara
                 mt = System.Convert.ToInt32(TarikhDate.Substring(5, 2)) - 1 + System.Convert.ToInt32(TarikhDate.Substring(0, 4)) * 12 - (System.Convert.ToInt32(TarikhShoro.Substring(5, 2)) - 1 + System.Convert.ToInt32(TarikhShoro.Substring(0, 4)) * 12) - 1;
                 // The part months at each end are added as fractions returned by ClsFunction.
                 mt1 = mt + ClsFunction.GetMonthPayan(System.Convert.ToInt32(TarikhDate.Substring(5, 2)), System.Convert.ToInt32(TarikhDate.Substring(8, 2)), TarikhDate.Substring(0, 4)) + ClsFunction.GetMonthShoro(System.Convert.ToInt32(TarikhShoro.Substring(5, 2)), System.Convert.ToInt32(TarikhShoro.Substring(8, 2)), TarikhShoro.Substring(0, 4));
-                Variable = (Variable + (System.Convert.ToDouble(Mablagh) * System.Convert.ToDouble(mt1)));
+                Variable = (Variable + (System.Convert.ToDouble(Mablagh) * mt1));
             }
             if (MabnayeMohasebe.Trim() == "سالانه")
             {
