@@ -31,11 +31,10 @@ namespace Bravara
                     TNameShakhash12.Text = dtr.Rows[dtr.Rows.Count - 1]["TNameShakhash2"].ToString();
                     TDate12.Text = dtr.Rows[dtr.Rows.Count - 1]["TDate2"].ToString();
                     MohatPay12.Text = dtr.Rows[dtr.Rows.Count - 1]["MohatPay"].ToString();
-                    var _with44 = ChGAmd;
                     if (dtr.Rows[dtr.Rows.Count - 1]["TMasahatK"].ToString().Trim() == "1")
-                        _with44.Checked = true;
+                        ChGAmd.Checked = true;
                     else
-                        _with44.Checked = false;
+                        ChGAmd.Checked = false;
                     TOmreDarakht.Text = dtr.Rows[dtr.Rows.Count - 1]["TMasahatK"].ToString();
                     TDarsadAzaf.Text = dtr.Rows[dtr.Rows.Count - 1]["TMsahatHamkaf"].ToString();
                     TMabAvarez12.Text = dtr.Rows[dtr.Rows.Count - 1]["TMabAvarez2"].ToString();
