@@ -57,57 +57,57 @@ namespace Bravara
 			}
 			else
 			{
-				bool flag5 = Operators.CompareString(((Control)this.TabageQ).Text.Trim(), "", false) == 0;
+				bool flag5 = Operators.CompareString(this.TabageQ.Text.Trim(), "", false) == 0;
 				if (flag5)
 				{
 					MsgBox.ShowMessage(0, "لطفا طبقه را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 				}
 				else
 				{
-					bool flag6 = ClsFunction.Val(((Control)this.DarsadQ).Text.Trim()) == 0.0 && ClsFunction.Val(((Control)this.ZaribQ).Text.Trim()) == 0.0;
+					bool flag6 = ClsFunction.Val(this.DarsadQ.Text.Trim()) == 0.0 && ClsFunction.Val(this.ZaribQ.Text.Trim()) == 0.0;
 					if (flag6)
 					{
 						MsgBox.ShowMessage(0, "لطفا درصد یا ضریب را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 					}
 					else
 					{
-						bool flag7 = ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim()) == 0.0;
+						bool flag7 = ClsFunction.Val(this.ArzeAzQ.Text.Trim()) == 0.0;
 						if (flag7)
 						{
 							MsgBox.ShowMessage(0, "لطفا عرض معبر از را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 						}
 						else
 						{
-							bool flag8 = ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim()) == 0.0;
+							bool flag8 = ClsFunction.Val(this.ArzeTaQ.Text.Trim()) == 0.0;
 							if (flag8)
 							{
 								MsgBox.ShowMessage(0, "لطفا عرض معبر تا را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							}
 							else
 							{
-								bool flag9 = ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim()) > ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim());
+								bool flag9 = ClsFunction.Val(this.ArzeAzQ.Text.Trim()) > ClsFunction.Val(this.ArzeTaQ.Text.Trim());
 								if (flag9)
 								{
 									MsgBox.ShowMessage(0, "(عرض معبر از) از (عرض معبر تا) بزرگتر می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-									((Control)this.ArzeAzQ).Focus();
+									this.ArzeAzQ.Focus();
 								}
 								else
 								{
-									bool flag10 = !ClsFunction.IsDate(((Control)this.DateazQ).Text);
+									bool flag10 = !ClsFunction.IsDate(this.DateazQ.Text);
 									if (flag10)
 									{
 										MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 									}
 									else
 									{
-										bool flag11 = !ClsFunction.IsDate(((Control)this.DatetaQ).Text) && Operators.CompareString(((Control)this.DatetaQ).Text.Trim(), "", false) != 0;
+										bool flag11 = !ClsFunction.IsDate(this.DatetaQ.Text) && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0;
 										if (flag11)
 										{
 											MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 										}
 										else
 										{
-											bool flag12 = string.Compare(((Control)this.DateazQ).Text, ((Control)this.DatetaQ).Text) == 1 && Operators.CompareString(((Control)this.DatetaQ).Text.Trim(), "", false) != 0;
+											bool flag12 = string.Compare(this.DateazQ.Text, this.DatetaQ.Text) == 1 && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0;
 											if (flag12)
 											{
 												MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
@@ -120,7 +120,7 @@ namespace Bravara
 													DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 													if (dialogResult != DialogResult.Yes)
 													{
-														((Control)this.Co2).Focus();
+														this.Co2.Focus();
 														return;
 													}
 												}
@@ -138,21 +138,21 @@ namespace Bravara
 															"','",
 															Conversions.ToString(this.KarbariQ.SelectedIndex),
 															"','",
-															ClsFunction.toPersianSQL(((Control)this.TabageQ).Text.Trim()),
+															ClsFunction.toPersianSQL(this.TabageQ.Text.Trim()),
 															"','",
-															((Control)this.DateazQ).Text.Replace("'", "''"),
+															this.DateazQ.Text.Replace("'", "''"),
 															"','",
-															((Control)this.DatetaQ).Text.Replace("'", "''"),
+															this.DatetaQ.Text.Replace("'", "''"),
 															"','",
-															Conversions.ToString(ClsFunction.Val(((Control)this.DarsadQ).Text)),
+															Conversions.ToString(ClsFunction.Val(this.DarsadQ.Text)),
 															"','",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ZaribQ).Text)),
+															Conversions.ToString(ClsFunction.Val(this.ZaribQ.Text)),
 															"','",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeAzQ).Text)),
+															Conversions.ToString(ClsFunction.Val(this.ArzeAzQ.Text)),
 															"','",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeTaQ).Text)),
+															Conversions.ToString(ClsFunction.Val(this.ArzeTaQ.Text)),
 															"',N'",
-															ClsFunction.toPersianSQL(((Control)this.SharhQ).Text.Trim()),
+															ClsFunction.toPersianSQL(this.SharhQ.Text.Trim()),
 															"','",
 															ClsFunction.code_dy,
 															"')  "
@@ -168,27 +168,27 @@ namespace Bravara
 														ClsFunction.FunQry(false, string.Concat(new string[]
 														{
 															"update Table_ER_ZarayebParvaneQ set Sharh=N'",
-															ClsFunction.toPersianSQL(((Control)this.SharhQ).Text.Trim()),
+															ClsFunction.toPersianSQL(this.SharhQ.Text.Trim()),
 															"',Karbari='",
 															Conversions.ToString(this.KarbariQ.SelectedIndex),
 															"', Tabage=N'",
-															ClsFunction.toPersianSQL(((Control)this.TabageQ).Text.Trim()),
+															ClsFunction.toPersianSQL(this.TabageQ.Text.Trim()),
 															"'  ,DateAs='",
-															((Control)this.DateazQ).Text.Trim().Replace("'", "''"),
+															this.DateazQ.Text.Trim().Replace("'", "''"),
 															"',DateTa='",
-															((Control)this.DatetaQ).Text.Trim().Replace("'", "''"),
+															this.DatetaQ.Text.Trim().Replace("'", "''"),
 															"',Darsad=",
-															Conversions.ToString(ClsFunction.Val(((Control)this.DarsadQ).Text.Trim())),
+															Conversions.ToString(ClsFunction.Val(this.DarsadQ.Text.Trim())),
 															",Zarib=",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ZaribQ).Text.Trim())),
+															Conversions.ToString(ClsFunction.Val(this.ZaribQ.Text.Trim())),
 															",ArzeMabarAz=",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeAzQ).Text.Trim())),
+															Conversions.ToString(ClsFunction.Val(this.ArzeAzQ.Text.Trim())),
 															",ArzeMabarTa=",
-															Conversions.ToString(ClsFunction.Val(((Control)this.ArzeTaQ).Text.Trim())),
+															Conversions.ToString(ClsFunction.Val(this.ArzeTaQ.Text.Trim())),
 															" where  code_dy='",
 															ClsFunction.code_dy,
 															"'  and   Id = '",
-															((Control)this.TIdQ).Text.Trim().Replace("'", "''"),
+															this.TIdQ.Text.Trim().Replace("'", "''"),
 															"' and  IdZ='",
 															Conversions.ToString(this.CodeList),
 															"'  "
@@ -257,43 +257,43 @@ namespace Bravara
 			}
 			else
 			{
-				bool flag5 = ClsFunction.Val(((Control)this.TMasahatTaA).Text.Trim()) == 0.0;
+				bool flag5 = ClsFunction.Val(this.TMasahatTaA.Text.Trim()) == 0.0;
 				if (flag5)
 				{
 					MsgBox.ShowMessage(0, "لطفا مساحت را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-					((Control)this.TMasahatTaA).Focus();
+					this.TMasahatTaA.Focus();
 				}
 				else
 				{
-					bool flag6 = ClsFunction.Val(((Control)this.TMabAt).Text.Trim()) == 0.0;
+					bool flag6 = ClsFunction.Val(this.TMabAt.Text.Trim()) == 0.0;
 					if (flag6)
 					{
 						MsgBox.ShowMessage(0, "لطفا مبلغ وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-						((Control)this.TMabAt).Focus();
+						this.TMabAt.Focus();
 					}
 					else
 					{
-						bool flag7 = !ClsFunction.IsDate(((Control)this.TDateAsA).Text);
+						bool flag7 = !ClsFunction.IsDate(this.TDateAsA.Text);
 						if (flag7)
 						{
 							MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-							((Control)this.TDateAsA).Focus();
+							this.TDateAsA.Focus();
 						}
 						else
 						{
-							bool flag8 = !ClsFunction.IsDate(((Control)this.TDateTaA).Text) && Operators.CompareString(((Control)this.TDateTaA).Text.Trim(), "", false) != 0;
+							bool flag8 = !ClsFunction.IsDate(this.TDateTaA.Text) && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0;
 							if (flag8)
 							{
 								MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-								((Control)this.TDateTaA).Focus();
+								this.TDateTaA.Focus();
 							}
 							else
 							{
-								bool flag9 = string.Compare(((Control)this.TDateAsA).Text, ((Control)this.TDateTaA).Text) == 1 && Operators.CompareString(((Control)this.TDateTaA).Text.Trim(), "", false) != 0;
+								bool flag9 = string.Compare(this.TDateAsA.Text, this.TDateTaA.Text) == 1 && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0;
 								if (flag9)
 								{
 									MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
-									((Control)this.TDateAsA).Focus();
+									this.TDateAsA.Focus();
 								}
 								else
 								{
@@ -303,7 +303,7 @@ namespace Bravara
 										DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 										if (dialogResult != DialogResult.Yes)
 										{
-											((Control)this.CoKA).Focus();
+											this.CoKA.Focus();
 											return;
 										}
 									}
@@ -321,15 +321,15 @@ namespace Bravara
 												"','",
 												Conversions.ToString(this.CoKA.SelectedIndex),
 												"','",
-												((Control)this.TDateAsA).Text.Replace("'", "''"),
+												this.TDateAsA.Text.Replace("'", "''"),
 												"','",
-												((Control)this.TDateTaA).Text.Replace("'", "''"),
+												this.TDateTaA.Text.Replace("'", "''"),
 												"','",
-												Conversions.ToString(ClsFunction.Val(((Control)this.TMasahatTaA).Text)),
+												Conversions.ToString(ClsFunction.Val(this.TMasahatTaA.Text)),
 												"','",
-												Conversions.ToString(ClsFunction.Val(((Control)this.TMabAt).Text)),
+												Conversions.ToString(ClsFunction.Val(this.TMabAt.Text)),
 												"',N'",
-												ClsFunction.toPersianSQL(((Control)this.TSharhA).Text.Trim()),
+												ClsFunction.toPersianSQL(this.TSharhA.Text.Trim()),
 												"','",
 												ClsFunction.code_dy,
 												"')  "
@@ -346,17 +346,17 @@ namespace Bravara
 												"update Table_ER_ZarayebListAtash set CoKA='",
 												Conversions.ToString(this.CoKA.SelectedIndex),
 												"', TDateAsA='",
-												((Control)this.TDateAsA).Text.Trim().Replace("'", "''"),
+												this.TDateAsA.Text.Trim().Replace("'", "''"),
 												"', TDateTaA='",
-												((Control)this.TDateTaA).Text.Trim().Replace("'", "''"),
+												this.TDateTaA.Text.Trim().Replace("'", "''"),
 												"', TMasahatTaA='",
-												((Control)this.TMasahatTaA).Text.Trim().Replace("'", "''"),
+												this.TMasahatTaA.Text.Trim().Replace("'", "''"),
 												"',TMabAt='",
-												((Control)this.TMabAt).Text.Trim().Replace("'", "''"),
+												this.TMabAt.Text.Trim().Replace("'", "''"),
 												"', TSharhA=N'",
-												((Control)this.TSharhA).Text.Trim().Replace("'", "''"),
+												this.TSharhA.Text.Trim().Replace("'", "''"),
 												"' where Id = '",
-												((Control)this.TIdDPA).Text.Trim().Replace("'", "''"),
+												this.TIdDPA.Text.Trim().Replace("'", "''"),
 												"' and  IdZ='",
 												Conversions.ToString(this.CodeList),
 												"' and code_dy='",
