@@ -18,8 +18,7 @@ namespace Bravara
 			{
 				DataTable dataTable = new DataTable();
 				dataTable = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
-				bool flag = Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0;
-				if (flag)
+				if (Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0)
 				{
 					dataTable = ClsFunction.FunQry(false, string.Concat(new object[]
 					{
@@ -40,8 +39,7 @@ namespace Bravara
 					{
 						if (flag2)
 						{
-							bool flag3 = Operators.CompareString(this.flagC, "0", false) == 0;
-							if (flag3)
+							if (Operators.CompareString(this.flagC, "0", false) == 0)
 							{
 								MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							}
@@ -50,72 +48,62 @@ namespace Bravara
 					}
 				}
 			}
-			bool flag4 = this.CodeList == 0;
-			if (flag4)
+			if (this.CodeList == 0)
 			{
 				MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 			}
 			else
 			{
-				bool flag5 = Operators.CompareString(this.TabageQ.Text.Trim(), "", false) == 0;
-				if (flag5)
+				if (Operators.CompareString(this.TabageQ.Text.Trim(), "", false) == 0)
 				{
 					MsgBox.ShowMessage(0, "لطفا طبقه را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 				}
 				else
 				{
-					bool flag6 = ClsFunction.Val(this.DarsadQ.Text.Trim()) == 0.0 && ClsFunction.Val(this.ZaribQ.Text.Trim()) == 0.0;
-					if (flag6)
+					if (ClsFunction.Val(this.DarsadQ.Text.Trim()) == 0.0 && ClsFunction.Val(this.ZaribQ.Text.Trim()) == 0.0)
 					{
 						MsgBox.ShowMessage(0, "لطفا درصد یا ضریب را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 					}
 					else
 					{
-						bool flag7 = ClsFunction.Val(this.ArzeAzQ.Text.Trim()) == 0.0;
-						if (flag7)
+						if (ClsFunction.Val(this.ArzeAzQ.Text.Trim()) == 0.0)
 						{
 							MsgBox.ShowMessage(0, "لطفا عرض معبر از را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 						}
 						else
 						{
-							bool flag8 = ClsFunction.Val(this.ArzeTaQ.Text.Trim()) == 0.0;
-							if (flag8)
+							if (ClsFunction.Val(this.ArzeTaQ.Text.Trim()) == 0.0)
 							{
 								MsgBox.ShowMessage(0, "لطفا عرض معبر تا را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							}
 							else
 							{
-								bool flag9 = ClsFunction.Val(this.ArzeAzQ.Text.Trim()) > ClsFunction.Val(this.ArzeTaQ.Text.Trim());
-								if (flag9)
+								if (ClsFunction.Val(this.ArzeAzQ.Text.Trim()) > ClsFunction.Val(this.ArzeTaQ.Text.Trim()))
 								{
 									MsgBox.ShowMessage(0, "(عرض معبر از) از (عرض معبر تا) بزرگتر می باشد", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 									this.ArzeAzQ.Focus();
 								}
 								else
 								{
-									bool flag10 = !ClsFunction.IsDate(this.DateazQ.Text);
-									if (flag10)
+									if (!ClsFunction.IsDate(this.DateazQ.Text))
 									{
 										MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 									}
 									else
 									{
-										bool flag11 = !ClsFunction.IsDate(this.DatetaQ.Text) && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0;
-										if (flag11)
+										if (!ClsFunction.IsDate(this.DatetaQ.Text) && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0)
 										{
 											MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 										}
 										else
 										{
-											bool flag12 = string.Compare(this.DateazQ.Text, this.DatetaQ.Text) == 1 && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0;
-											if (flag12)
+											if (string.Compare(this.DateazQ.Text, this.DatetaQ.Text) == 1 && Operators.CompareString(this.DatetaQ.Text.Trim(), "", false) != 0)
 											{
 												MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 											}
 											else
 											{
-												bool flag13 = Operators.CompareString(this.flagC, "0", false) == 0;
-												if (flag13)
+												if (Operators.CompareString(this.flagC, "0", false) == 0)
 												{
 													DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 													if (dialogResult != DialogResult.Yes)
@@ -195,8 +183,7 @@ namespace Bravara
 														}));
 														this.dgcount = 1;
 													}
-													bool flag14 = Operators.CompareString(this.flagC, "0", false) == 0;
-													if (flag14)
+													if (Operators.CompareString(this.flagC, "0", false) == 0)
 													{
 														this.ResetDarsadParvaneQ();
 													}
@@ -218,8 +205,7 @@ namespace Bravara
 			{
 				DataTable dataTable = new DataTable();
 				dataTable = ClsFunction.FunQry(false, " SELECT ZaribFlag From Table_Setting  ");
-				bool flag = Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0;
-				if (flag)
+				if (Operators.CompareString(dataTable.Rows[0][0].ToString(), "False", false) == 0)
 				{
 					dataTable = ClsFunction.FunQry(false, string.Concat(new object[]
 					{
@@ -240,8 +226,7 @@ namespace Bravara
 					{
 						if (flag2)
 						{
-							bool flag3 = Operators.CompareString(this.flagC, "0", false) == 0;
-							if (flag3)
+							if (Operators.CompareString(this.flagC, "0", false) == 0)
 							{
 								MsgBox.ShowMessage(0, "امکان ثبت جدید در این سال را ندارید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							}
@@ -250,55 +235,48 @@ namespace Bravara
 					}
 				}
 			}
-			bool flag4 = this.CodeList == 0;
-			if (flag4)
+			if (this.CodeList == 0)
 			{
 				MsgBox.ShowMessage(0, "لطفا ضریب را انتخاب  نمائید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 			}
 			else
 			{
-				bool flag5 = ClsFunction.Val(this.TMasahatTaA.Text.Trim()) == 0.0;
-				if (flag5)
+				if (ClsFunction.Val(this.TMasahatTaA.Text.Trim()) == 0.0)
 				{
 					MsgBox.ShowMessage(0, "لطفا مساحت را وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 					this.TMasahatTaA.Focus();
 				}
 				else
 				{
-					bool flag6 = ClsFunction.Val(this.TMabAt.Text.Trim()) == 0.0;
-					if (flag6)
+					if (ClsFunction.Val(this.TMabAt.Text.Trim()) == 0.0)
 					{
 						MsgBox.ShowMessage(0, "لطفا مبلغ وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 						this.TMabAt.Focus();
 					}
 					else
 					{
-						bool flag7 = !ClsFunction.IsDate(this.TDateAsA.Text);
-						if (flag7)
+						if (!ClsFunction.IsDate(this.TDateAsA.Text))
 						{
 							MsgBox.ShowMessage(0, "لطفا( تاریخ از) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 							this.TDateAsA.Focus();
 						}
 						else
 						{
-							bool flag8 = !ClsFunction.IsDate(this.TDateTaA.Text) && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0;
-							if (flag8)
+							if (!ClsFunction.IsDate(this.TDateTaA.Text) && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0)
 							{
 								MsgBox.ShowMessage(0, "لطفا( تاریخ تا) را صحیح وارد نمایید", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 								this.TDateTaA.Focus();
 							}
 							else
 							{
-								bool flag9 = string.Compare(this.TDateAsA.Text, this.TDateTaA.Text) == 1 && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0;
-								if (flag9)
+								if (string.Compare(this.TDateAsA.Text, this.TDateTaA.Text) == 1 && Operators.CompareString(this.TDateTaA.Text.Trim(), "", false) != 0)
 								{
 									MsgBox.ShowMessage(0, "تاریخ از) بزرگتر از (تاریخ تا) است)", "خطا", "تائید", "خیر", "انصراف", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 									this.TDateAsA.Focus();
 								}
 								else
 								{
-									bool flag10 = Operators.CompareString(this.flagC, "0", false) == 0;
-									if (flag10)
+									if (Operators.CompareString(this.flagC, "0", false) == 0)
 									{
 										DialogResult dialogResult = MsgBox.ShowMessage(0, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", "تایید", "انصراف", "انصراف", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign);
 										if (dialogResult != DialogResult.Yes)
@@ -365,8 +343,7 @@ namespace Bravara
 											}));
 											this.dgcount = 1;
 										}
-										bool flag11 = Operators.CompareString(this.flagC, "0", false) == 0;
-										if (flag11)
+										if (Operators.CompareString(this.flagC, "0", false) == 0)
 										{
 											this.ResetDarsadAtash();
 										}
