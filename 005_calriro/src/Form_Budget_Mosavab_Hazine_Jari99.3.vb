@@ -6,7 +6,7 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
     Private Sub dg_show()
 
 
-        Dim sss As String = ""
+        Dim where1 As String = ""
         Dim DtS As New DataTable
         Dim s As String = "select code_h,name_t2,tadad_pishnadi,mab_pishnadi,tadad_mosavab,mab_mosavab,code_g,code_k,code_m,code_t, code_t2,'1' as noe "
 
@@ -17,9 +17,9 @@ Partial Public Class Form_Budget_Mosavab_Hazine_Jari99
 
 
         s += " from budje_pishnahadi_hazinejari_show where code_a='" & code_a & "'  and code_sh='" & code_sh &
-"' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & s1 & s2 & sss & "  "
+"' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & s1 & s2 & where1 & "  "
         s += " union select '','جمع' as a,'0',sum(mab_pishnadi),'0',sum(mab_mosavab),'0','0','0','0', '0','2' as noe,'','','' from budje_pishnahadi_hazinejari_show where code_a='" & code_a & "'  and code_sh='" & code_sh &
-"' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & s1 & s2 & sss & "  order by noe,code_h"
+"' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & s1 & s2 & where1 & "  order by noe,code_h"
         DtS = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
 
         DataGridView1.DataSource = Nothing
