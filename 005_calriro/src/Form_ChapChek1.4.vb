@@ -141,8 +141,8 @@ Partial Public Class Form_ChapChek1
 
         cry.SetParameterValue("date_a", datea)
         ' Val reads only the leading numeric part, so a thousands separator ends the number.
-        Dim xxx As Double = Val(Trim(dt.Rows(0)(0).ToString))
-        Dim str1 As String = xxx.ToString
+        Dim mablag As Double = Val(Trim(dt.Rows(0)(0).ToString))
+        Dim str1 As String = mablag.ToString
         Dim str2 As String = ""
         ' Puts one space between characters. "1250000" becomes "1 2 5 0 0 0 0". No space goes
         ' before the first digit.
