@@ -58,7 +58,7 @@ Partial Public Class Form_ChapChek1a
         ' cell 18 of its current grid row. With no match, Rows(0) below throws outside the Try.
         dt = objDbfunctions.FunQry("select mab_bas,dae_ch,vagh,ShomareSheba,Nazadebank,sharh_articl from sanad2 where salmali=" & set_data.id_salmali.ToString & " and code_s= " & Val(Form_sanad_ha1a.TextBox1.Text) & " and r=" & Val(Form_sanad_ha1a.DataGridView1.CurrentRow.Cells(18).Value.ToString) & "and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
         Dim str, date_a1, mab_s1, mab_s2, mab_s3, vagh1, vagh2, sheba, datee1 As String
-        Dim str111 As Double
+        Dim mablag As Double
         Dim x, sl, _val As Integer
         ' The amount in words is split at the last three digits. For 1250300, Adad reads "1250000"
         ' and Three reads "300", joined by " و ". When Three gives blank, as for "000", the " و "
@@ -79,8 +79,8 @@ Partial Public Class Form_ChapChek1a
         date_a1 = Mid(date_a1, 1, 1) & " " & Mid(date_a1, 2, 1) & " " & Mid(date_a1, 3, 1) & " " & Mid(date_a1, 4, 1) & " " & Mid(date_a1, 5, 1) & " " & Mid(date_a1, 6, 1) & " " & Mid(date_a1, 7, 1) & " " & Mid(date_a1, 8, 1)
 
         rpt.SetParameterValue("date_a", date_a1)
-        str111 = Val(Trim(dt.Rows(0).Item(0).ToString))
-        mab_s1 = str111.ToString
+        mablag = Val(Trim(dt.Rows(0).Item(0).ToString))
+        mab_s1 = mablag.ToString
         mab_s2 = ""
         ' The numeric amount is printed with a space between digits, e.g. 1250 becomes "1 2 5 0".
         For x = 1 To mab_s1.Length
@@ -177,7 +177,7 @@ Partial Public Class Form_ChapChek1a
     ''' </summary>
     Private Sub printnew3Tabriz()
         Dim date_a1, mab_s, mab_s2, mab_s3, sheba, mab_a1, datee1 As String
-        Dim str111 As Double
+        Dim mablag As Double
         Dim _val, sl As Integer
         Dim vagh1, vagh2 As String
         Dim rpt As New chek_malat_aslinewT
@@ -195,8 +195,8 @@ Partial Public Class Form_ChapChek1a
         date_a1 = Trim(dt.Rows(0).Item(1).ToString)
         rpt.SetParameterValue("date_a", date_a1)
 
-        str111 = Val(Trim(dt.Rows(0).Item(0).ToString))
-        mab_a1 = str111.ToString
+        mablag = Val(Trim(dt.Rows(0).Item(0).ToString))
+        mab_a1 = mablag.ToString
         ' N0 adds group separators, e.g. 1250300 gives "#1,250,300#".
         rpt.SetParameterValue("mab_a", "#" & Val(mab_a1).ToString("N0") & "#")
         rpt.SetParameterValue("date_h", h_date)
