@@ -23,8 +23,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
         If reader.Rows.Count > 0 Then TextBoxX3.Text = Val(reader.Rows(0).Item(0).ToString) Else TextBoxX3.Text = ""
 
         Dim readerik As DataTable = New DataTable
-        Dim pp As Double = 0
-        Dim pppp As Double = 0
+        Dim mabPh As Double = 0
+        Dim mabPd As Double = 0
 
 
         ' Only rows with Id 4 to 6 or Id -2 are summed. Each amount is split by its percentage:
@@ -33,8 +33,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
         readerik = objDbfunctions.FunQry(" select round(sum(MabP*darsadp)/100,0) as MabPh ,round(sum(MabMs*darsadmd)/100,0) as MabMsh ,round(sum(MabMtP*darsadmtp)/100,0) as MabMtPh,round(sum(MabMt*darsadmt)/100,0) as MabMth,  round(sum(MabP*(100-darsadp))/100,0) as MabPd ,round(sum(MabMs*(100-darsadmd))/100,0) as MabMsd ,round(sum(MabMtP*(100-darsadmtp))/100,0) as MabMtPd,round(sum(MabMt*(100-darsadmt))/100,0) as MabMtd    from  budje_masaref   where  ((Id>3 and Id<7) or Id=-2) and   salmali='" & id_salmali & "' and   code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
         If readerik.Rows.Count > 0 Then
 
-            pp = Val(readerik.Rows(0).Item("MabPh").ToString)
-            pppp = Val(readerik.Rows(0).Item("MabPd").ToString)
+            mabPh = Val(readerik.Rows(0).Item("MabPh").ToString)
+            mabPd = Val(readerik.Rows(0).Item("MabPd").ToString)
 
 
         End If
@@ -42,8 +42,8 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
 
         reader = objDbfunctions.FunQry("select sum(mab_pishnadi) from budje_pishnahadi_hazinejari  where    code_k=1 and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and salmali=" & Val(id_salmali) & " ", DataType.DataTable)
         ' An aggregate with no GROUP BY returns one row even when nothing matches. Its NULL comes
-        ' back as an empty string, Val turns that into 0, and the box then shows just pp.
-        If reader.Rows.Count > 0 Then TextBoxX7.Text = Val(reader.Rows(0).Item(0).ToString) + pp Else TextBoxX7.Text = pp
+        ' back as an empty string, Val turns that into 0, and the box then shows just mabPh.
+        If reader.Rows.Count > 0 Then TextBoxX7.Text = Val(reader.Rows(0).Item(0).ToString) + mabPh Else TextBoxX7.Text = mabPh
 
         ' This is the current-expense share of proposed revenue. A revenue of 2000 with sahm_jari
         ' 40 gives 800.
@@ -54,7 +54,7 @@ Partial Public Class Form_Budget_Pishnahadi_Hazine_Jari99
         ' The code_k=1 rows above and the code_k<>1 rows here split the current-expense rows in
         ' two. The share part of budje_masaref is added to the first and the remainder to the
         ' second.
-        If reader.Rows.Count > 0 Then TextBoxX10.Text = Val(reader.Rows(0).Item(0).ToString) + pppp Else TextBoxX10.Text = pppp
+        If reader.Rows.Count > 0 Then TextBoxX10.Text = Val(reader.Rows(0).Item(0).ToString) + mabPd Else TextBoxX10.Text = mabPd
 
         ' The commas are stripped because Val stops at the first comma, so "1,250" would read as
         ' 1. The balances below depend on the boxes above being filled first.
