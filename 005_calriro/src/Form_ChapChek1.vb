@@ -185,27 +185,27 @@ Partial Public Class Form_ChapChek1
     ''' </summary>
     Function h_date() As String
         Dim mm As Double
-        Dim a0 As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 1, 4)
-        Dim a1 As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 6, 2)
-        Dim a2 As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 9, 2)
+        Dim sal As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 1, 4)
+        Dim mah As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 6, 2)
+        Dim rooz As String = Mid(Trim(dt.Rows(0).Item(1).ToString), 9, 2)
         s2 = ""
-        If Len(Trim(a0)) > 3 Then
-            If Trim(Three(Mid(Trim(a0), Len(Trim(a0)) - 2, 3))) = "" Then
+        If Len(Trim(sal)) > 3 Then
+            If Trim(Three(Mid(Trim(sal), Len(Trim(sal)) - 2, 3))) = "" Then
                 ' Only the part above the last three digits goes to Adad, with zeros in their
                 ' place. The last three digits are spelled by Three and joined with " و ". For
                 ' example, 1402 gives Adad("1000") & " و " & Three("402").
-                s1 = Adad(Mid(Trim(a0), 1, Len(Trim(a0)) - 3) & "000")
+                s1 = Adad(Mid(Trim(sal), 1, Len(Trim(sal)) - 3) & "000")
             Else
-                s1 = Adad(Mid(Trim(a0), 1, Len(Trim(a0)) - 3) & "000") & " و " & Three(Mid(Trim(a0), Len(Trim(a0)) - 2, 3))
+                s1 = Adad(Mid(Trim(sal), 1, Len(Trim(sal)) - 3) & "000") & " و " & Three(Mid(Trim(sal), Len(Trim(sal)) - 2, 3))
             End If
         Else
-            s1 = Three(Trim(Val(a0)))
+            s1 = Three(Trim(Val(sal)))
         End If
 
-        s2 = Three(Trim(Val(a2)))
+        s2 = Three(Trim(Val(rooz)))
 
         ' Months 1 to 12 map to the names of the solar months.
-        mm = Val(a1)
+        mm = Val(mah)
         If mm = 1 Then
             s3 = "فروردین"
         ElseIf mm = 2 Then
