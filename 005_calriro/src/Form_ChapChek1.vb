@@ -279,11 +279,11 @@ Partial Public Class Form_ChapChek1
             Dim vague As String = ""
             vague = Trim(dt.Rows(0).Item(2).ToString) & "###"
             If Trim(dt.Rows(0).Item("ShomareSheba").ToString) <> "" And (Fensaro.set_data.name_shercatAsli = "بخشداری تبریز" Or Fensaro.set_data.name_shercatAsli = "بخشداری تبریز رضوی" Or Fensaro.set_data.name_shercatAsli = "بخشداری باسمنج") Then
-                Dim dollar_tumann As String = ""
+                Dim ir As String = ""
                 If Trim(dt.Rows(0).Item("ShomareSheba").ToString).Length = 24 Then
-                    dollar_tumann = "IR"
+                    ir = "IR"
                 End If
-                vague = "خودتان جهت واریز بحساب شماره " + dollar_tumann + Trim(dt.Rows(0).Item("ShomareSheba").ToString) + " بنام " + Trim(dt.Rows(0).Item(2).ToString) + " نزد بانک " + Trim(dt.Rows(0).Item("Nazadebank").ToString) + " انتقال بطریق حواله پایا بابت " + Trim(dt.Rows(0).Item("sharh_articl").ToString) + "###"
+                vague = "خودتان جهت واریز بحساب شماره " + ir + Trim(dt.Rows(0).Item("ShomareSheba").ToString) + " بنام " + Trim(dt.Rows(0).Item(2).ToString) + " نزد بانک " + Trim(dt.Rows(0).Item("Nazadebank").ToString) + " انتقال بطریق حواله پایا بابت " + Trim(dt.Rows(0).Item("sharh_articl").ToString) + "###"
             End If
 
             myreport.SetParameterValue("vagh", vague)
