@@ -276,17 +276,17 @@ Partial Public Class Form_ChapChek1
 
 
             myreport.SetParameterValue("mab_h", "###" & ss2)
-            Dim vague As String = ""
-            vague = Trim(dt.Rows(0).Item(2).ToString) & "###"
+            Dim vagh As String = ""
+            vagh = Trim(dt.Rows(0).Item(2).ToString) & "###"
             If Trim(dt.Rows(0).Item("ShomareSheba").ToString) <> "" And (Fensaro.set_data.name_shercatAsli = "بخشداری تبریز" Or Fensaro.set_data.name_shercatAsli = "بخشداری تبریز رضوی" Or Fensaro.set_data.name_shercatAsli = "بخشداری باسمنج") Then
                 Dim ir As String = ""
                 If Trim(dt.Rows(0).Item("ShomareSheba").ToString).Length = 24 Then
                     ir = "IR"
                 End If
-                vague = "خودتان جهت واریز بحساب شماره " + ir + Trim(dt.Rows(0).Item("ShomareSheba").ToString) + " بنام " + Trim(dt.Rows(0).Item(2).ToString) + " نزد بانک " + Trim(dt.Rows(0).Item("Nazadebank").ToString) + " انتقال بطریق حواله پایا بابت " + Trim(dt.Rows(0).Item("sharh_articl").ToString) + "###"
+                vagh = "خودتان جهت واریز بحساب شماره " + ir + Trim(dt.Rows(0).Item("ShomareSheba").ToString) + " بنام " + Trim(dt.Rows(0).Item(2).ToString) + " نزد بانک " + Trim(dt.Rows(0).Item("Nazadebank").ToString) + " انتقال بطریق حواله پایا بابت " + Trim(dt.Rows(0).Item("sharh_articl").ToString) + "###"
             End If
 
-            myreport.SetParameterValue("vagh", vague)
+            myreport.SetParameterValue("vagh", vagh)
             ss2 = myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(0).Name
             ss4 = myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(1).Name
             ss6 = myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(2).Name
