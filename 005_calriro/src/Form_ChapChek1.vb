@@ -300,25 +300,25 @@ Partial Public Class Form_ChapChek1
             ' Left offsets are scaled by 566.82572 and truncated with Int. This base shift is
             ' added to every Left below, so changing v_ch moves the whole layout sideways while
             ' Top values stay put. For example, v_ch = 17 gives Int(4 * 566.82572 / 2) = 1133.
-            Dim a As Integer = Int((21 - Val(v_ch)) * 566.82572 / 2)
+            Dim leftMargin As Integer = Int((21 - Val(v_ch)) * 566.82572 / 2)
             ' Objects are addressed by their index in section 0 of chek_malatnew1, so reordering
             ' objects in the report design sends these positions to different fields.
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(3).Left = a
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(3).Left = leftMargin
 
             ' Each v_ field sets a Left and its matching h_ field sets the Top. The fixed amount
             ' subtracted after scaling differs for each object.
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(4).Left = a + Int(Val(v_mab_nagde) * 566.82572)
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(4).Left = leftMargin + Int(Val(v_mab_nagde) * 566.82572)
             myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(4).Top = Int(Val(h_mab_nagde) * 566.82572)
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(5).Left = a + Int(Val(v_date_a) * 566.82572 - 2834)
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(5).Left = leftMargin + Int(Val(v_date_a) * 566.82572 - 2834)
             myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(5).Top = Int(Val(h_date_a) * 566.82572 - 170)
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(0).Left = a + Int(Val(v_mab_h) * 566.82572 - 7000)
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(0).Left = leftMargin + Int(Val(v_mab_h) * 566.82572 - 7000)
             myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(0).Top = Int(Val(h_mab_h) * 566.82572 - 170)
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(1).Left = a + Int(Val(v_vagh) * 566.82572 - 7000)
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(1).Left = leftMargin + Int(Val(v_vagh) * 566.82572 - 7000)
             myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(1).Top = Int(Val(h_vagh) * 566.82572 - 170)
 
-            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(2).Left = a + Int(Val(v_date_h) * 566.82572 - 6000)
+            myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(2).Left = leftMargin + Int(Val(v_date_h) * 566.82572 - 6000)
             myreport.ReportDefinition.Sections.Item(0).ReportObjects.Item(2).Top = Int(Val(h_date_h) * 566.82572 - 170)
-            Dim aa As Integer = a + Int(Val(h_date_h) * 566.82572)
+            Dim aa As Integer = leftMargin + Int(Val(h_date_h) * 566.82572)
 
 
             ' Any exception above, including an empty result at dt.Rows(0), leaves the viewer
