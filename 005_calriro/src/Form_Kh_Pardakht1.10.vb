@@ -10,7 +10,7 @@ Partial Public Class Form_Kh_Pardakht1
     Private Sub print1()
         noe_chap = 1
         Dim dt As DataTable
-        Dim rrr As Integer
+        Dim satr As Integer
         Dim mablagh_bishtarin_chek As Double
         Dim sat_bishtarin_chek As Integer
         Dim sat As Integer
@@ -36,22 +36,22 @@ Partial Public Class Form_Kh_Pardakht1
         r.SetParameterValue("mabchek", Val(Replace(t16.Text, ",", "", 1, -1, CompareMethod.Text)))
 
         mablagh_bishtarin_chek = 0
-        For rrr = 0 To tedad_chap
-            If Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString) > mablagh_bishtarin_chek Then
-                mablagh_bishtarin_chek = Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString)
-                sat_bishtarin_chek = rrr
+        For satr = 0 To tedad_chap
+            If Val(DataGridView1.Rows(satr).Cells(2).Value.ToString) > mablagh_bishtarin_chek Then
+                mablagh_bishtarin_chek = Val(DataGridView1.Rows(satr).Cells(2).Value.ToString)
+                sat_bishtarin_chek = satr
             End If
 
-            r.SetParameterValue("name_" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr).Cells(34).Value.ToString))
-            r.SetParameterValue("sh_chek" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr).Cells(3).Value.ToString))
-            r.SetParameterValue("sh_hesab" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr).Cells(5).Value.ToString))
-            r.SetParameterValue("date" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr).Cells(4).Value.ToString))
-            r.SetParameterValue("name_b" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr).Cells(6).Value.ToString))
-            r.SetParameterValue("mab" & (rrr + 1).ToString, Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString))
+            r.SetParameterValue("name_" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr).Cells(34).Value.ToString))
+            r.SetParameterValue("sh_chek" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr).Cells(3).Value.ToString))
+            r.SetParameterValue("sh_hesab" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr).Cells(5).Value.ToString))
+            r.SetParameterValue("date" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr).Cells(4).Value.ToString))
+            r.SetParameterValue("name_b" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr).Cells(6).Value.ToString))
+            r.SetParameterValue("mab" & (satr + 1).ToString, Val(DataGridView1.Rows(satr).Cells(2).Value.ToString))
 
             ' mab_kol is not zeroed here. print2 counts on these first-page amounts already being
             ' in the total before its own pages add theirs.
-            mab_kol = mab_kol + Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString)
+            mab_kol = mab_kol + Val(DataGridView1.Rows(satr).Cells(2).Value.ToString)
         Next
         If DataGridView1.Rows.Count < 6 Then
             For sat = DataGridView1.Rows.Count To 5
@@ -122,7 +122,7 @@ Partial Public Class Form_Kh_Pardakht1
         chap_samat = True
         seting(r1)
         chap_samat = False
-        Dim rrr As Integer
+        Dim satr As Integer
         Dim mablagh_bishtarin_chek As Double
         Dim sat_bishtarin_chek As Integer
         Dim sat As Integer
@@ -141,20 +141,20 @@ Partial Public Class Form_Kh_Pardakht1
                 tedad_chap = DataGridView1.Rows.Count - start + 1
             End If
 
-            For rrr = 0 To tedad_chap - 1
-                If Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString) > mablagh_bishtarin_chek Then
-                    mablagh_bishtarin_chek = Val(DataGridView1.Rows(rrr).Cells(2).Value.ToString)
-                    sat_bishtarin_chek = rrr
+            For satr = 0 To tedad_chap - 1
+                If Val(DataGridView1.Rows(satr).Cells(2).Value.ToString) > mablagh_bishtarin_chek Then
+                    mablagh_bishtarin_chek = Val(DataGridView1.Rows(satr).Cells(2).Value.ToString)
+                    sat_bishtarin_chek = satr
                 End If
 
-                r1.SetParameterValue("name_" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr + start - 1).Cells(34).Value.ToString))
-                r1.SetParameterValue("sh_chek" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr + start - 1).Cells(3).Value.ToString))
-                r1.SetParameterValue("sh_hesab" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr + start - 1).Cells(5).Value.ToString))
-                r1.SetParameterValue("date" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr + start - 1).Cells(4).Value.ToString))
-                r1.SetParameterValue("name_b" & (rrr + 1).ToString, Trim(DataGridView1.Rows(rrr + start - 1).Cells(6).Value.ToString))
-                r1.SetParameterValue("mab" & (rrr + 1).ToString, Val(DataGridView1.Rows(rrr + start - 1).Cells(2).Value.ToString))
+                r1.SetParameterValue("name_" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr + start - 1).Cells(34).Value.ToString))
+                r1.SetParameterValue("sh_chek" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr + start - 1).Cells(3).Value.ToString))
+                r1.SetParameterValue("sh_hesab" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr + start - 1).Cells(5).Value.ToString))
+                r1.SetParameterValue("date" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr + start - 1).Cells(4).Value.ToString))
+                r1.SetParameterValue("name_b" & (satr + 1).ToString, Trim(DataGridView1.Rows(satr + start - 1).Cells(6).Value.ToString))
+                r1.SetParameterValue("mab" & (satr + 1).ToString, Val(DataGridView1.Rows(satr + start - 1).Cells(2).Value.ToString))
 
-                mab_kol = mab_kol + Val(DataGridView1.Rows(rrr + start - 1).Cells(2).Value.ToString)
+                mab_kol = mab_kol + Val(DataGridView1.Rows(satr + start - 1).Cells(2).Value.ToString)
             Next
 
             If tedad_chap < 11 Then
