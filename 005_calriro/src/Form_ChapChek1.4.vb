@@ -136,7 +136,7 @@ Partial Public Class Form_ChapChek1
         ' Slashes are removed and the first eight characters are spaced. 1402/05/09 becomes "1 4 0
         ' 2 0 5 0 9". Mid returns "" past the end, so a shorter date leaves trailing spaces, and
         ' characters after the eighth are dropped.
-        datea = datea.ToString.Replace("/", "")
+        datea = datea.Replace("/", "")
         datea = Mid(datea, 1, 1) + " " + Mid(datea, 2, 1) + " " + Mid(datea, 3, 1) + " " + Mid(datea, 4, 1) + " " + Mid(datea, 5, 1) + " " + Mid(datea, 6, 1) + " " + Mid(datea, 7, 1) + " " + Mid(datea, 8, 1)
 
         cry.SetParameterValue("date_a", datea)

@@ -34,7 +34,7 @@ Partial Public Class Form_ChapChek1
                 mab_h = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
             End If
 
-            date_a = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+            date_a = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
             date_a = Mid(date_a, 1, 1) & " " & Mid(date_a, 2, 1) & " " & Mid(date_a, 3, 1) & " " & Mid(date_a, 4, 1) & " " & Mid(date_a, 5, 1) & " " & Mid(date_a, 6, 1) _
                 & " " & Mid(date_a, 7, 1) & " " & Mid(date_a, 8, 1)
 
@@ -135,7 +135,7 @@ Partial Public Class Form_ChapChek1
                 mab_h = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
             End If
 
-            date_a = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+            date_a = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
             date_a = Mid(date_a, 1, 1) & " " & Mid(date_a, 2, 1) & " " & Mid(date_a, 3, 1) & " " & Mid(date_a, 4, 1) & " " & Mid(date_a, 5, 1) & " " & Mid(date_a, 6, 1) _
                 & " " & Mid(date_a, 7, 1) & " " & Mid(date_a, 8, 1)
 

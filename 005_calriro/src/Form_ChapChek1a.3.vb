@@ -75,7 +75,7 @@ Partial Public Class Form_ChapChek1a
 
         ' The slashes are removed and the first eight characters are spaced apart. Mid past the
         ' end yields "", so a shorter date leaves trailing spaces.
-        date_a1 = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+        date_a1 = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
         date_a1 = Mid(date_a1, 1, 1) & " " & Mid(date_a1, 2, 1) & " " & Mid(date_a1, 3, 1) & " " & Mid(date_a1, 4, 1) & " " & Mid(date_a1, 5, 1) & " " & Mid(date_a1, 6, 1) & " " & Mid(date_a1, 7, 1) & " " & Mid(date_a1, 8, 1)
 
         rpt.SetParameterValue("date_a", date_a1)

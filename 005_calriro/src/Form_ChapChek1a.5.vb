@@ -30,7 +30,7 @@ Partial Public Class Form_ChapChek1a
         End If
 
         '----------------------------
-        dateh_ = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+        dateh_ = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
         ' Spaces out an eight-digit date with its slashes removed. Mid returns "" past the end, so
         ' a shorter date leaves trailing spaces.
         dateh_ = Mid(dateh_, 1, 1) & " " & Mid(dateh_, 2, 1) & " " & Mid(dateh_, 3, 1) & " " & Mid(dateh_, 4, 1) & " " & Mid(dateh_, 5, 1) & " " & Mid(dateh_, 6, 1) & " " & Mid(dateh_, 7, 1) & " " & Mid(dateh_, 8, 1)

@@ -62,7 +62,7 @@ Partial Public Class Form_ChapChek1a
 
 
 
-        date_a = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+        date_a = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
 
         ' Only the first eight characters are kept, spaced out one by one. For example,
         ' "1402/05/09" gives "1 4 0 2 0 5 0 9". A shorter date leaves trailing spaces, and a
@@ -214,7 +214,7 @@ Partial Public Class Form_ChapChek1a
 
 
 
-        date_a = Trim(dt.Rows(0).Item(1).ToString).ToString.Replace("/", "")
+        date_a = Trim(dt.Rows(0).Item(1).ToString).Replace("/", "")
 
         date_a = Mid(date_a, 1, 1) + " " + Mid(date_a, 2, 1) + " " + Mid(date_a, 3, 1) + " " + Mid(date_a, 4, 1) + " " + Mid(date_a, 5, 1) + " " + Mid(date_a, 6, 1) + " " + Mid(date_a, 7, 1) + " " + Mid(date_a, 8, 1)
 
