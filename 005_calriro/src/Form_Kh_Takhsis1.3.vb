@@ -91,22 +91,22 @@ Partial Public Class Form_Kh_Takhsis1
             For i2 = 0 To ds2.Rows.Count - 1
                 Dim namehesab As String = ""
                 namehesab = ds2.Rows(i2).Item("name_k").ToString.Trim
-                If (CType(ds2.Rows(i2).Item("name_k").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_k").ToString.Trim <> "") Then
                     namehesab = ds2.Rows(i2).Item("name_k").ToString.Trim
                 End If
-                If (CType(ds2.Rows(i2).Item("name_m").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_m").ToString.Trim <> "") Then
                     namehesab = namehesab & "/" & ds2.Rows(i2).Item("name_m").ToString.Trim
                 End If
-                If (CType(ds2.Rows(i2).Item("name_t").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_t").ToString.Trim <> "") Then
                     namehesab = namehesab & "/" & ds2.Rows(i2).Item("name_t").ToString.Trim
                 End If
-                If (CType(ds2.Rows(i2).Item("name_t2").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_t2").ToString.Trim <> "") Then
                     namehesab = namehesab & "/" & ds2.Rows(i2).Item("name_t2").ToString.Trim
                 End If
-                If (CType(ds2.Rows(i2).Item("name_g").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_g").ToString.Trim <> "") Then
                     namehesab = namehesab & "/" & ds2.Rows(i2).Item("name_g").ToString.Trim
                 End If
-                If (CType(ds2.Rows(i2).Item("name_z").ToString.Trim, String) <> "") Then
+                If (ds2.Rows(i2).Item("name_z").ToString.Trim <> "") Then
                     namehesab = namehesab & "/" & ds2.Rows(i2).Item("name_z").ToString.Trim
                 End If
                 If (ds2.Rows(i2).Item("code_g").ToString.Trim = "10001") Then
