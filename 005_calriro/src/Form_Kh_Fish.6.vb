@@ -144,7 +144,7 @@ Partial Public Class Form_Kh_Fish
 
                             Try
                                 Dim Mablagh3 As String = Val(Dtdaramad.Rows(j).Item(2)).ToString("N0").Trim
-                                Mablagh += Val(CType(Dtdaramad.Rows(j).Item(2).ToString.Trim, String))
+                                Mablagh += Val(Dtdaramad.Rows(j).Item(2).ToString.Trim)
                                 If j = 0 Then
                                     Avarez1 = Dtdaramad.Rows(j).Item(0).ToString.Trim
                                     Avarez2 = Dtdaramad.Rows(j).Item(1).ToString.Trim
@@ -291,7 +291,7 @@ Partial Public Class Form_Kh_Fish
                 For j = 0 To Dtdaramad.Rows.Count - 1
 
                     Try
-                        Mablagh += Val(CType(Dtdaramad.Rows(j).Item(2).ToString.Trim, String))
+                        Mablagh += Val(Dtdaramad.Rows(j).Item(2).ToString.Trim)
                         If j = 0 Then
                             Avarez1 = Dtdaramad.Rows(j).Item(0).ToString.Trim
                             Avarez2 = Dtdaramad.Rows(j).Item(1).ToString.Trim
