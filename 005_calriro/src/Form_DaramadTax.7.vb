@@ -36,7 +36,7 @@ Partial Public Class Form_DaramadTax
             Catch ex As Exception
             Finally
             End Try
-            Dim a As DataSetSoratRiz = New DataSetSoratRiz
+            Dim ds As DataSetSoratRiz = New DataSetSoratRiz
             ' The dehyari row is matched on the five location codes only, with no year filter.
             Dim SqlAdapter As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
             SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_a", code_a)
@@ -49,7 +49,7 @@ Partial Public Class Form_DaramadTax
                 ' dehyari and code_hasab are tables of the typed DataSetSoratRiz; it has no
                 ' DaramadTax1 or DaramadTax2, so those are filled by name and added to it. A fill
                 ' error is silently skipped, except for DaramadTax1.
-                SqlAdapter.Fill(a.Tables("dehyari"))
+                SqlAdapter.Fill(ds.Tables("dehyari"))
             Catch ex As Exception
             End Try
 
@@ -64,7 +64,7 @@ Partial Public Class Form_DaramadTax
             SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp1 As New DataTable
             Try
-                SqlAdapter1.Fill(a, "DaramadTax1")
+                SqlAdapter1.Fill(ds, "DaramadTax1")
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show(ex.Message)
                 bb.Dispose()
@@ -100,7 +100,7 @@ Partial Public Class Form_DaramadTax
             SqlAdapter9.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp9 As New DataTable
             Try
-                SqlAdapter9.Fill(a, "DaramadTax2")
+                SqlAdapter9.Fill(ds, "DaramadTax2")
             Catch ex As Exception
             End Try
 
@@ -114,12 +114,12 @@ Partial Public Class Form_DaramadTax
             SqlAdapter2.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
             Dim adp2 As New DataTable
             Try
-                SqlAdapter2.Fill(a.Tables("code_hasab"))
+                SqlAdapter2.Fill(ds.Tables("code_hasab"))
             Catch ex As Exception
             End Try
             ' SetDataSource runs only after all four tables are filled, so the report binds to the
             ' complete dataset.
-            bb.SetDataSource(a)
+            bb.SetDataSource(ds)
             ' chap_samat is set to True before seting(bb) runs, so seting sees it as True.
             chap_samat = True
             seting(bb)
@@ -187,7 +187,7 @@ Partial Public Class Form_DaramadTax
                 Catch ex As Exception
                 Finally
                 End Try
-                Dim a As DataSetSoratRiz = New DataSetSoratRiz
+                Dim ds As DataSetSoratRiz = New DataSetSoratRiz
                 Dim SqlAdapter As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_a", code_a)
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_sh", code_sh)
@@ -196,7 +196,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp As New DataTable
                 Try
-                    SqlAdapter.Fill(a.Tables("dehyari"))
+                    SqlAdapter.Fill(ds.Tables("dehyari"))
                 Catch ex As Exception
                 End Try
 
@@ -208,7 +208,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp1 As New DataTable
                 Try
-                    SqlAdapter1.Fill(a, "DaramadTax1")
+                    SqlAdapter1.Fill(ds, "DaramadTax1")
                 Catch ex As Exception
                 End Try
 
@@ -240,7 +240,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapterq.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adpq As New DataTable
                 Try
-                    SqlAdapterq.Fill(a, "DaramadTax2")
+                    SqlAdapterq.Fill(ds, "DaramadTax2")
                 Catch ex As Exception
                 End Try
 
@@ -252,10 +252,10 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter2.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp2 As New DataTable
                 Try
-                    SqlAdapter2.Fill(a.Tables("code_hasab"))
+                    SqlAdapter2.Fill(ds.Tables("code_hasab"))
                 Catch ex As Exception
                 End Try
-                bb.SetDataSource(a)
+                bb.SetDataSource(ds)
                 chap_samat = True
                 seting(bb)
                 Dim p1 As String = ""
@@ -412,7 +412,7 @@ Partial Public Class Form_DaramadTax
                 Catch ex As Exception
                 Finally
                 End Try
-                Dim a As DataSetSoratRiz = New DataSetSoratRiz
+                Dim ds As DataSetSoratRiz = New DataSetSoratRiz
                 Dim SqlAdapter As New SqlClient.SqlDataAdapter("select  * from  dehyari  where   code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy ", Fensaro.set_data.con)
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_a", code_a)
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_sh", code_sh)
@@ -421,7 +421,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp As New DataTable
                 Try
-                    SqlAdapter.Fill(a.Tables("dehyari"))
+                    SqlAdapter.Fill(ds.Tables("dehyari"))
                 Catch ex As Exception
                 End Try
 
@@ -433,7 +433,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter1.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp1 As New DataTable
                 Try
-                    SqlAdapter1.Fill(a, "DaramadTax1")
+                    SqlAdapter1.Fill(ds, "DaramadTax1")
                 Catch ex As Exception
                 End Try
 
@@ -465,7 +465,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapterq.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adpq As New DataTable
                 Try
-                    SqlAdapterq.Fill(a, "DaramadTax2")
+                    SqlAdapterq.Fill(ds, "DaramadTax2")
                 Catch ex As Exception
                 End Try
 
@@ -477,10 +477,10 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter2.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                 Dim adp2 As New DataTable
                 Try
-                    SqlAdapter2.Fill(a.Tables("code_hasab"))
+                    SqlAdapter2.Fill(ds.Tables("code_hasab"))
                 Catch ex As Exception
                 End Try
-                bb.SetDataSource(a)
+                bb.SetDataSource(ds)
                 chap_samat = True
                 seting(bb)
                 Dim p1 As String = ""
