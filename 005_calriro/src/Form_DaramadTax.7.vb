@@ -24,7 +24,7 @@ Partial Public Class Form_DaramadTax
         If (formatDarkhastKharid = 0) Then
 
 
-            Dim bb As New calriro.Sanade_DarKhastKHaridTadad()
+            Dim rep As New calriro.Sanade_DarKhastKHaridTadad()
 
             ' The shared connection is opened only when it is Closed, and Fill then leaves it
             ' open. If Open fails, the error is dropped. Each Fill below is also wrapped, but a
@@ -67,7 +67,7 @@ Partial Public Class Form_DaramadTax
                 SqlAdapter1.Fill(ds, "DaramadTax1")
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show(ex.Message)
-                bb.Dispose()
+                rep.Dispose()
                 Exit Sub
             End Try
 
@@ -119,10 +119,10 @@ Partial Public Class Form_DaramadTax
             End Try
             ' SetDataSource runs only after all four tables are filled, so the report binds to the
             ' complete dataset.
-            bb.SetDataSource(ds)
-            ' chap_samat is set to True before seting(bb) runs, so seting sees it as True.
+            rep.SetDataSource(ds)
+            ' chap_samat is set to True before seting(rep) runs, so seting sees it as True.
             chap_samat = True
-            seting(bb)
+            seting(rep)
             ' name_sh is a form-level field, so these assignments last beyond this call. With
             ' NoeMali 4 it becomes name_shercat with the word removed. Spaces around the removed
             ' word stay, because nothing trims the result.
@@ -134,23 +134,23 @@ Partial Public Class Form_DaramadTax
             ' other NoeMali, the name_sh parameter is empty and namesh carries the field.
             If (NoeMali = 1) Then
                 name_sh = ""
-                bb.SetParameterValue("name_sh", Trim(name_shercat))
+                rep.SetParameterValue("name_sh", Trim(name_shercat))
             Else
-                bb.SetParameterValue("name_sh", "")
+                rep.SetParameterValue("name_sh", "")
             End If
-            bb.SetParameterValue("namesh", name_sh)
+            rep.SetParameterValue("namesh", name_sh)
             ' The word is removed from name_b with no trim, so spaces around it remain in nameb.
-            bb.SetParameterValue("nameb", name_b.Replace("بخش", ""))
-            bb.SetParameterValue("namedy", name_dy)
+            rep.SetParameterValue("nameb", name_b.Replace("بخش", ""))
+            rep.SetParameterValue("namedy", name_dy)
             ' Ch2 drives nomayeshtarikh and Ch1 drives nomayeshshomare. The checkbox numbers do
             ' not follow the parameter order.
-            bb.SetParameterValue("nomayeshtarikh", Ch2.Checked)
-            bb.SetParameterValue("nomayeshshomare", Ch1.Checked)
+            rep.SetParameterValue("nomayeshtarikh", Ch2.Checked)
+            rep.SetParameterValue("nomayeshshomare", Ch1.Checked)
             ' This repeats the SQL filter inside the report engine. salmali and code_s are
             ' compared as unquoted numbers, and the five location codes as trimmed, quoted
             ' strings. For example, id_salmali "7" and TextBox1 "15" give "{DaramadTax1.salmali}=7
             ' and {DaramadTax1.code_s}=15 and {DaramadTax1.code_a}='…'".
-            bb.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
+            rep.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
             Try
 
 
@@ -158,19 +158,19 @@ Partial Public Class Form_DaramadTax
                 ' that form closes. Any other value prints without a preview. An exception in
                 ' either path is caught and its message is shown to the user.
                 If noechap = 0 Then
-                    Form_gozaresh.CrystalReportViewer1.ReportSource = bb
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                     Form_gozaresh.ShowDialog()
                 Else
                     ' PrintToPrinter(1, False, 1, 1000) prints one uncollated copy of pages 1 to
                     ' 1000 to the report's printer. Any pages past 1000 are not printed.
-                    bb.PrintToPrinter(1, False, 1, 1000)
+                    rep.PrintToPrinter(1, False, 1, 1000)
 
                 End If
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show(ex.Message)
             Finally
-                bb.Close()
-                bb.Dispose()
+                rep.Close()
+                rep.Dispose()
             End Try
         Else
             ' Only the value 1 reaches this layout. Every value other than 0 and 1 falls through
@@ -178,7 +178,7 @@ Partial Public Class Form_DaramadTax
             If (formatDarkhastKharid = 1) Then
 
 
-                Dim bb As New calriro.Sanade_DarKhastKHaridTadad2()
+                Dim rep As New calriro.Sanade_DarKhastKHaridTadad2()
 
                 Try
                     If Fensaro.set_data.con.State = ConnectionState.Closed Then
@@ -255,9 +255,9 @@ Partial Public Class Form_DaramadTax
                     SqlAdapter2.Fill(ds.Tables("code_hasab"))
                 Catch ex As Exception
                 End Try
-                bb.SetDataSource(ds)
+                rep.SetDataSource(ds)
                 chap_samat = True
-                seting(bb)
+                seting(rep)
                 Dim p1 As String = ""
                 Dim p2 As String = ""
                 Dim p3 As String = ""
@@ -361,10 +361,10 @@ Partial Public Class Form_DaramadTax
                 End If
                 ' Every parameter the layout defines needs a value before it is viewed or printed.
                 ' So p1 to p4 are always passed, as "" when no note was built.
-                bb.SetParameterValue("p1", p1)
-                bb.SetParameterValue("p2", p2)
-                bb.SetParameterValue("p3", p3)
-                bb.SetParameterValue("p4", p4)
+                rep.SetParameterValue("p1", p1)
+                rep.SetParameterValue("p2", p2)
+                rep.SetParameterValue("p3", p3)
+                rep.SetParameterValue("p4", p4)
                 If (NoeMali = 4) Then
                     name_sh = name_shercat.Replace("فرمانداری", "")
                 End If
@@ -373,37 +373,37 @@ Partial Public Class Form_DaramadTax
                 ' NoeMali, the name_sh parameter is empty.
                 If (NoeMali = 1) Then
                     name_sh = ""
-                    bb.SetParameterValue("name_sh", Trim(name_shercat))
+                    rep.SetParameterValue("name_sh", Trim(name_shercat))
                 Else
-                    bb.SetParameterValue("name_sh", "")
+                    rep.SetParameterValue("name_sh", "")
                 End If
-                bb.SetParameterValue("namesh", name_sh)
-                bb.SetParameterValue("nameb", name_b.Replace("بخش", ""))
-                bb.SetParameterValue("namedy", name_dy)
-                bb.SetParameterValue("nomayeshtarikh", Ch2.Checked)
-                bb.SetParameterValue("nomayeshshomare", Ch1.Checked)
-                bb.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
+                rep.SetParameterValue("namesh", name_sh)
+                rep.SetParameterValue("nameb", name_b.Replace("بخش", ""))
+                rep.SetParameterValue("namedy", name_dy)
+                rep.SetParameterValue("nomayeshtarikh", Ch2.Checked)
+                rep.SetParameterValue("nomayeshshomare", Ch1.Checked)
+                rep.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
                 Try
 
 
                     If noechap = 0 Then
-                        Form_gozaresh.CrystalReportViewer1.ReportSource = bb
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                         Form_gozaresh.ShowDialog()
                     Else
-                        bb.PrintToPrinter(1, False, 1, 1000)
+                        rep.PrintToPrinter(1, False, 1, 1000)
 
                     End If
                 Catch ex As Exception
                     System.Windows.Forms.MessageBox.Show(ex.Message)
                 Finally
-                    bb.Close()
-                    bb.Dispose()
+                    rep.Close()
+                    rep.Dispose()
                 End Try
             Else
 
                 ' This branch handles every formatDarkhastKharid other than 0 and 1. Its data
                 ' loading and notes match the branch above.
-                Dim bb As New calriro.Sanade_DarKhastKHaridTadad2A5()
+                Dim rep As New calriro.Sanade_DarKhastKHaridTadad2A5()
 
                 Try
                     If Fensaro.set_data.con.State = ConnectionState.Closed Then
@@ -480,9 +480,9 @@ Partial Public Class Form_DaramadTax
                     SqlAdapter2.Fill(ds.Tables("code_hasab"))
                 Catch ex As Exception
                 End Try
-                bb.SetDataSource(ds)
+                rep.SetDataSource(ds)
                 chap_samat = True
-                seting(bb)
+                seting(rep)
                 Dim p1 As String = ""
                 Dim p2 As String = ""
                 Dim p3 As String = ""
@@ -569,36 +569,36 @@ Partial Public Class Form_DaramadTax
                     Next
 
                 End If
-                bb.SetParameterValue("p1", p1)
-                bb.SetParameterValue("p2", p2)
-                bb.SetParameterValue("p3", p3)
-                bb.SetParameterValue("p4", p4)
+                rep.SetParameterValue("p1", p1)
+                rep.SetParameterValue("p2", p2)
+                rep.SetParameterValue("p3", p3)
+                rep.SetParameterValue("p4", p4)
                 ' Unlike the other two layouts, this branch sets no name_sh parameter and never
                 ' clears name_sh when NoeMali is 1. namesh gets whatever the field holds.
                 If (NoeMali = 4) Then
                     name_sh = name_shercat.Replace("فرمانداری", "")
                 End If
-                bb.SetParameterValue("namesh", name_sh)
-                bb.SetParameterValue("nameb", name_b.Replace("بخش", ""))
-                bb.SetParameterValue("namedy", name_dy)
-                bb.SetParameterValue("nomayeshtarikh", Ch2.Checked)
-                bb.SetParameterValue("nomayeshshomare", Ch1.Checked)
-                bb.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
+                rep.SetParameterValue("namesh", name_sh)
+                rep.SetParameterValue("nameb", name_b.Replace("بخش", ""))
+                rep.SetParameterValue("namedy", name_dy)
+                rep.SetParameterValue("nomayeshtarikh", Ch2.Checked)
+                rep.SetParameterValue("nomayeshshomare", Ch1.Checked)
+                rep.RecordSelectionFormula = "{DaramadTax1.salmali}=" & Trim(id_salmali) & " and {DaramadTax1.code_s}=" & Val(TextBox1.Text) & " and {DaramadTax1.code_a}='" & Trim(code_a) & "' and {DaramadTax1.code_sh}='" & Trim(code_sh) & "' and {DaramadTax1.code_b}='" & Trim(code_b) & "' and {DaramadTax1.code_da}='" & Trim(code_da) & "' and {DaramadTax1.code_dy}='" & Trim(code_dy) & "'"
                 Try
 
 
                     If noechap = 0 Then
-                        Form_gozaresh.CrystalReportViewer1.ReportSource = bb
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                         Form_gozaresh.ShowDialog()
                     Else
-                        bb.PrintToPrinter(1, False, 1, 1000)
+                        rep.PrintToPrinter(1, False, 1, 1000)
 
                     End If
                 Catch ex As Exception
                     System.Windows.Forms.MessageBox.Show(ex.Message)
                 Finally
-                    bb.Close()
-                    bb.Dispose()
+                    rep.Close()
+                    rep.Dispose()
                 End Try
             End If
         End If
