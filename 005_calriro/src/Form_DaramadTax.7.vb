@@ -221,13 +221,13 @@ Partial Public Class Form_DaramadTax
 
                 Dim ss As String = " select  * from  DaramadTax2  where   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & set_data.id_salmali & "'  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
                 Dim RowCountt As Integer = 0
-                Dim rr As Integer = 0
+                Dim tik_shode As Integer = 0
                 ' As well as switching to the Entekhab='1' query on the first ticked row, this
-                ' loop sets rr, which later decides how p1 to p4 are built.
+                ' loop sets tik_shode, which later decides how p1 to p4 are built.
                 For i As Integer = 0 To DataGridView1.RowCount - 1
                     If (DataGridView1.Rows(i).Cells(1).Value = True) Then
                         ss = " select  * from  DaramadTax2  where Entekhab='1' and   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & set_data.id_salmali & "'  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-                        rr = 1
+                        tik_shode = 1
                         Exit For
                     End If
 
@@ -262,11 +262,11 @@ Partial Public Class Form_DaramadTax
                 Dim p2 As String = ""
                 Dim p3 As String = ""
                 Dim p4 As String = ""
-                ' rr picks where the notes come from. If it is 0 (nothing ticked), they come from
+                ' tik_shode picks where the notes come from. If it is 0 (nothing ticked), they come from
                 ' the first four grid rows by position. If it is 1, they come from the first four
                 ' ticked rows. This must match the DaramadTax2 query chosen above, or the notes
                 ' will describe lines other than those printed.
-                If (rr = 0) Then
+                If (tik_shode = 0) Then
                     If (DataGridView1.Rows.Count > 0) Then
                         Dim dtd1 As New DataTable
                         ' This looks up the budget line for grid row 0. The five account levels
@@ -446,13 +446,13 @@ Partial Public Class Form_DaramadTax
 
                 Dim ss As String = " select  * from  DaramadTax2  where   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & set_data.id_salmali & "'  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
                 Dim RowCountt As Integer = 0
-                Dim rr As Integer = 0
+                Dim tik_shode As Integer = 0
                 ' As well as switching to the Entekhab='1' query on the first ticked row, this
-                ' loop sets rr, which later decides how p1 to p4 are built.
+                ' loop sets tik_shode, which later decides how p1 to p4 are built.
                 For i As Integer = 0 To DataGridView1.RowCount - 1
                     If (DataGridView1.Rows(i).Cells(1).Value = True) Then
                         ss = " select  * from  DaramadTax2  where Entekhab='1' and   code_s='" & Val(TextBox1.Text) & "'  and  salmali='" & set_data.id_salmali & "'  and  code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy "
-                        rr = 1
+                        tik_shode = 1
                         Exit For
                     End If
 
@@ -487,10 +487,10 @@ Partial Public Class Form_DaramadTax
                 Dim p2 As String = ""
                 Dim p3 As String = ""
                 Dim p4 As String = ""
-                ' rr picks where the notes come from. If it is 0 (nothing ticked), they come from
+                ' tik_shode picks where the notes come from. If it is 0 (nothing ticked), they come from
                 ' the first four grid rows by position. If it is 1, they come from the first four
                 ' ticked rows, matching the Entekhab query chosen above.
-                If (rr = 0) Then
+                If (tik_shode = 0) Then
                     If (DataGridView1.Rows.Count > 0) Then
                         Dim dtd1 As New DataTable
                         ' This looks up the budget line for grid row 0 from cells 14 to 18, plus
