@@ -314,15 +314,15 @@ Partial Public Class Form_DaramadTax
                     End If
 
                 Else
-                    ' rrr counts only ticked rows, in grid order. The 1st, 2nd, 3rd and 4th ticked
-                    ' rows fill p1, p2, p3 and p4. A 5th or later ticked row still increments rrr
+                    ' tedad_tik counts only ticked rows, in grid order. The 1st, 2nd, 3rd and 4th ticked
+                    ' rows fill p1, p2, p3 and p4. A 5th or later ticked row still increments tedad_tik
                     ' but matches no slot, so it adds no note. Unticked rows between ticked ones
                     ' do not use up a slot. For example, ticks on rows 2, 5 and 9 fill p1, p2 and
                     ' p3 and leave p4 empty.
-                    Dim rrr As Integer = 0
+                    Dim tedad_tik As Integer = 0
                     For i As Integer = 0 To DataGridView1.Rows.Count - 1
                         If (DataGridView1.Rows(i).Cells(1).Value = True) Then
-                            If (rrr = 0) Then
+                            If (tedad_tik = 0) Then
 
                                 Dim dtd1 As New DataTable
                                 ' This is the same lookup as in the positional case, but for the
@@ -332,7 +332,7 @@ Partial Public Class Form_DaramadTax
                                     p1 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 1) Then
+                            If (tedad_tik = 1) Then
 
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
@@ -340,21 +340,21 @@ Partial Public Class Form_DaramadTax
                                     p2 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 2) Then
+                            If (tedad_tik = 2) Then
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p3 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 3) Then
+                            If (tedad_tik = 3) Then
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p4 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            rrr = rrr + 1
+                            tedad_tik = tedad_tik + 1
                         End If
                     Next
 
@@ -528,13 +528,13 @@ Partial Public Class Form_DaramadTax
                     End If
 
                 Else
-                    ' rrr counts ticked rows in grid order and maps the first four to p1 to p4.
+                    ' tedad_tik counts ticked rows in grid order and maps the first four to p1 to p4.
                     ' Ticked rows past the fourth are ignored. Unticked rows in between do not use
                     ' up a slot.
-                    Dim rrr As Integer = 0
+                    Dim tedad_tik As Integer = 0
                     For i As Integer = 0 To DataGridView1.Rows.Count - 1
                         If (DataGridView1.Rows(i).Cells(1).Value = True) Then
-                            If (rrr = 0) Then
+                            If (tedad_tik = 0) Then
 
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
@@ -542,7 +542,7 @@ Partial Public Class Form_DaramadTax
                                     p1 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 1) Then
+                            If (tedad_tik = 1) Then
 
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
@@ -550,21 +550,21 @@ Partial Public Class Form_DaramadTax
                                     p2 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 2) Then
+                            If (tedad_tik = 2) Then
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p3 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            If (rrr = 3) Then
+                            If (tedad_tik = 3) Then
                                 Dim dtd1 As New DataTable
                                 dtd1 = objDbfunctions.FunQry(" select code_h,name_t2 from tafsili_hasab2 where salmali=" & Trim(id_salmali) & " and code_g='" & Trim(DataGridView1.Rows(i).Cells(14).Value.ToString).Replace("'", "''") & "'and code_k='" & Trim(DataGridView1.Rows(i).Cells(15).Value.ToString).Replace("'", "''") & "'and code_m='" & Trim(DataGridView1.Rows(i).Cells(16).Value.ToString).Replace("'", "''") & "'and code_t='" & Trim(DataGridView1.Rows(i).Cells(17).Value.ToString).Replace("'", "''") & "' and code_t2='" & Trim(DataGridView1.Rows(i).Cells(18).Value.ToString).Replace("'", "''") & "' and code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
                                 If (dtd1.Rows.Count > 0) Then
                                     p4 = "خرید اقلام بالا از محل " & dtd1.Rows(0).Item(1).ToString.Trim & " ردیف " & dtd1.Rows(0).Item(0).ToString.Trim & " بودجه سال " & salmali & " بلامانع است "
                                 End If
                             End If
-                            rrr = rrr + 1
+                            tedad_tik = tedad_tik + 1
                         End If
                     Next
 
