@@ -9,11 +9,11 @@ Partial Public Class Form_DaramadTax
         If Val(Replace(TextboxX_fensaro4.Text, ",", "")) = 0 Then
             Pmsgbox.ShowMessage(1, "لطفا اطلاعات را کامل وارد نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Else
-            Dim s As Boolean = False
+            Dim kotrol_sh_chek As Boolean = False
             ' The query result is read as a Boolean, so any False result blocks use of a cheque
             ' book.
-            s = objDbFunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.Byte)
-            If s = False Then
+            kotrol_sh_chek = objDbFunctions.FunQry("select kotrol_sh_chek from samat where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.Byte)
+            If kotrol_sh_chek = False Then
                 Pmsgbox.ShowMessage(1, "در تنظیمات امکان استفاده از دسته چک انتخاب نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
