@@ -137,7 +137,7 @@ Partial Public Class Form_DaramadTax
                     DataGridView1.EndEdit()
                 Catch ex As Exception
                 End Try
-                Dim s As Boolean = False
+                Dim entekhab_shode As Boolean = False
                 date_sanad = ""
                 Shomare_sanad = ""
                 CodeHpay = ""
@@ -147,12 +147,12 @@ Partial Public Class Form_DaramadTax
                 t1pay = "0"
                 t2pay = "0"
                 SumMabpay = 0
-                ' Every row is used, so s ends True whenever the grid has rows. A row with a
+                ' Every row is used, so entekhab_shode ends True whenever the grid has rows. A row with a
                 ' non-zero column 25 stops the whole save.
                 For index = 0 To DataGridView1.Rows.Count - 1
 
                     If True Then
-                        s = True
+                        entekhab_shode = True
                         If Val(DataGridView1.Rows(index).Cells(25).Value.ToString) <> 0 Then
                             Pmsgbox.ShowMessage(1, "از ردیف های انتخابی قبلا ثبت شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Exit Sub
@@ -196,7 +196,7 @@ Partial Public Class Form_DaramadTax
 
 
                 Next
-                If s = False Then
+                If entekhab_shode = False Then
                     Pmsgbox.ShowMessage(1, "لطفا ردیف مورد نظر را انتخاب نمایید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End If
