@@ -36,7 +36,6 @@ Partial Public Class Form_DaramadTax
                 If dtab3.Rows.Count > 0 Then
                     ListBox1.Items.Add("گروه وابسته :" & Trim(DataGridView1.CurrentRow.Cells(19).Value.ToString) & "-" & Trim(dtab3.Rows(0).Item(1).ToString))
                 End If
-                Dim aa As String = ""
                 ' Each level query pins the deeper codes. Level 1 needs code_m1=0, level 2 needs
                 ' code_m1>0 and code_m2=0, and so on. A row therefore shows only the levels its
                 ' cells 34–36 actually reach.
