@@ -5,7 +5,7 @@ Partial Public Class Form_Kh_Nagd
 
     Private Function date1() As Boolean
         'sabt tarikh
-        Dim q As Boolean
+        Dim tarikh_sahih As Boolean
         Dim far, my1 As Integer
 
         If Not IsDate(tabdil(t2.Text)) Then
@@ -55,35 +55,35 @@ Partial Public Class Form_Kh_Nagd
 
                             If tabdil(t2.Text) <= tabdil(DS.Tables("min").Rows(0).Item(0)) Then
                                 If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                    If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then q = True
+                                    If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then tarikh_sahih = True
 
                                 Else
-                                    q = True
+                                    tarikh_sahih = True
 
                                 End If
 
                             Else
                                 ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                                q = True
+                                tarikh_sahih = True
                             End If
 
 
                         Else
                             ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                            q = True
+                            tarikh_sahih = True
                         End If
                     Else
                         If tabdil(t2.Text) >= tabdil(DS.Tables("max").Rows(0).Item(0)) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then q = True
+                                If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then tarikh_sahih = True
 
                             Else
-                                q = True
+                                tarikh_sahih = True
 
                             End If
                         Else
                             ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                            q = True
+                            tarikh_sahih = True
 
                         End If
 
@@ -93,23 +93,23 @@ Partial Public Class Form_Kh_Nagd
                     If Not IsDBNull(DS.Tables("min").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) <= tabdil(DS.Tables("min").Rows(0).Item(0)) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then q = True
+                                If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then tarikh_sahih = True
 
                             Else
-                                q = True
+                                tarikh_sahih = True
                             End If
 
                         Else
                             ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                            q = True
+                            tarikh_sahih = True
 
                         End If
                     Else
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                            If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then q = True
+                            If ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then tarikh_sahih = True
 
                         Else
-                            q = True
+                            tarikh_sahih = True
                         End If
                     End If
 
@@ -117,12 +117,12 @@ Partial Public Class Form_Kh_Nagd
 
 
             Else
-                q = False
+                tarikh_sahih = False
                 ShowMessage(1, "تاریخ مورد نظر در محدوده زمانی سال مالی نیست", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
             End If
         End If
-        Return q
+        Return tarikh_sahih
     End Function
 
     Private Sub t1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
