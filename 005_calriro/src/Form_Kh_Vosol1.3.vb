@@ -34,7 +34,7 @@ Partial Public Class Form_Kh_Vosol1
         End If
     End Function
     Private Function date1() As Boolean
-        Dim a As Boolean
+        Dim tarikh_sahih As Boolean
         Dim dif1 As Integer
         Dim dif2 As Integer
         If Not IsDate(tabdil(t2.Text)) Then
@@ -88,31 +88,31 @@ Partial Public Class Form_Kh_Vosol1
                         If tabdil(t2.Text) <= tabdil(ds.Tables("min").Rows(0).Item(0)) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
                                 If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
-                                    a = True
+                                    tarikh_sahih = True
                                 End If
                             Else
-                                a = True
+                                tarikh_sahih = True
                             End If
                         Else
                             Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                            a = True
+                            tarikh_sahih = True
                         End If
                     Else
                         Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                        a = True
+                        tarikh_sahih = True
                     End If
                 Else
                     If tabdil(t2.Text) >= tabdil(ds.Tables("max").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
-                                a = True
+                                tarikh_sahih = True
                             End If
                         Else
-                            a = True
+                            tarikh_sahih = True
                         End If
                     Else
                         Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                        a = True
+                        tarikh_sahih = True
                     End If
                 End If
             Else
@@ -120,30 +120,30 @@ Partial Public Class Form_Kh_Vosol1
                     If tabdil(t2.Text) <= tabdil(ds.Tables("min").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
                             If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
-                                a = True
+                                tarikh_sahih = True
                             End If
                         Else
-                            a = True
+                            tarikh_sahih = True
                         End If
                     Else
                         Pmsgbox.ShowMessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                        a = True
+                        tarikh_sahih = True
                     End If
                 Else
                     If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
                         If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.Yes Then
-                            a = True
+                            tarikh_sahih = True
                         End If
                     Else
-                        a = True
+                        tarikh_sahih = True
                     End If
                 End If
             End If
         Else
-            a = False
+            tarikh_sahih = False
             Pmsgbox.ShowMessage(1, "تاریخ مورد نظر در محدوده زمانی سال مالی نیست", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         End If
-        Return a
+        Return tarikh_sahih
     End Function
     Private Sub t1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles t1.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
