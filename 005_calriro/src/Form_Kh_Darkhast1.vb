@@ -94,7 +94,7 @@ Partial Public Class Form_Kh_Darkhast1
     ''' t2_KeyDown moves focus on only when this returns True.
     ''' </summary>
     Private Function date1() As Boolean
-        Dim y, x As Integer
+        Dim dif1, dif2 As Integer
         If Not IsDate(shamsi_to_miliadi.tabdil(t2.Text)) Then
 
             Dim Res As Integer = Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -116,8 +116,8 @@ Partial Public Class Form_Kh_Darkhast1
             Da1.SelectCommand.CommandType = CommandType.Text
             Da1.Fill(ds1, "sal_mali1")
             Try
-                y = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds1.Tables("sal_mali1").Rows(0)(2).ToString()))
-                x = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds1.Tables("sal_mali1").Rows(0)(3).ToString()))
+                dif1 = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds1.Tables("sal_mali1").Rows(0)(2).ToString()))
+                dif2 = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds1.Tables("sal_mali1").Rows(0)(3).ToString()))
             Catch ex As Exception
 
             End Try
