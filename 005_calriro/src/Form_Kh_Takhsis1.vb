@@ -72,8 +72,8 @@ Partial Public Class Form_Kh_Takhsis1
     End Function
 
     Private Function date1() As Boolean
-        Dim y As Integer
-        Dim b As Integer
+        Dim dif1 As Integer
+        Dim dif2 As Integer
         If Not (IsDate(tabdil(t2.Text))) Then
             Pmsgbox.showmessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
 
@@ -89,8 +89,8 @@ Partial Public Class Form_Kh_Takhsis1
             adpt.Fill(ds, "sal_mali1")
 
             Try
-                y = DateDiff("d", tabdil(t2.Text), tabdil(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
-                b = DateDiff("d", tabdil(t2.Text), tabdil(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
+                dif1 = DateDiff("d", tabdil(t2.Text), tabdil(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
+                dif2 = DateDiff("d", tabdil(t2.Text), tabdil(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
             Catch ex As Exception
 
             End Try
