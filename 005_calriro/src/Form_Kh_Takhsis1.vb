@@ -31,7 +31,7 @@ Partial Public Class Form_Kh_Takhsis1
 
     Private Sub Form_Kh_Darkhast_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not (Trim(t4.Text) = "") Or Trim(t1.Text) = "" Or DataGridView1.Rows.Count = 0 Then Exit Sub
-        Pmsgbox.ShowMessage(1, "فرم شماره " & t1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+        Pmsgbox.ShowMessage(1, "فرم شماره " & t1.Text & " ثبت نشده است", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         e.Cancel = True
     End Sub
 
@@ -75,7 +75,7 @@ Partial Public Class Form_Kh_Takhsis1
         Dim dif1 As Integer
         Dim dif2 As Integer
         If Not (IsDate(tabdil(t2.Text))) Then
-            Pmsgbox.showmessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+            Pmsgbox.showmessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         Else
 
@@ -127,7 +127,7 @@ Partial Public Class Form_Kh_Takhsis1
                         If tabdil(t2.Text) >= tabdil(CStr(ds.Tables("max").Rows(0).Item(0))) Then
                             If tabdil(t2.Text) <= tabdil(CStr(ds.Tables("min").Rows(0).Item(0))) Then
                                 If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                    If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                                    If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                         Return True
 
                                     End If
@@ -137,18 +137,18 @@ Partial Public Class Form_Kh_Takhsis1
 
 
                             Else
-                                Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                                Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                                 Return True
                             End If
                         Else
-                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Return True
                         End If
 
                     Else
                         If tabdil(t2.Text) >= tabdil(CStr(ds.Tables("max").Rows(0).Item(0))) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     Return True
                                 End If
                             Else
@@ -156,7 +156,7 @@ Partial Public Class Form_Kh_Takhsis1
                             End If
 
                         Else
-                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های  قبلی کوچکتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Return True
                         End If
 
@@ -165,7 +165,7 @@ Partial Public Class Form_Kh_Takhsis1
                     If Not IsDBNull(ds.Tables("min").Rows(0).Item(0)) Then
                         If tabdil(t2.Text) <= tabdil(CStr(ds.Tables("min").Rows(0).Item(0))) Then
                             If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                                If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                     Return True
                                 End If
                             Else
@@ -173,12 +173,12 @@ Partial Public Class Form_Kh_Takhsis1
                             End If
 
                         Else
-                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                            Pmsgbox.showmessage(1, "تاریخ مورد نظر از تاریخ فرم های بعدی بزرگتر می باشد", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                             Return True
                         End If
                     Else
                         If tabdil(t2.Text) > tabdil(RTrim(date_roze)) Then
-                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
+                            If Pmsgbox.ShowMessage(1, "تاریخ مورد نظر بزرگتر از تاریخ سیستم میباشد", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                                 Return True
                             End If
                         Else
@@ -188,7 +188,7 @@ Partial Public Class Form_Kh_Takhsis1
                 End If
             Else
                 date1 = False
-                Pmsgbox.ShowMessage(1, "تاریخ مورد نظر در محدوده زمانی سال مالی نیست", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                Pmsgbox.ShowMessage(1, "تاریخ مورد نظر در محدوده زمانی سال مالی نیست", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             End If
         End If
     End Function
@@ -215,7 +215,7 @@ Partial Public Class Form_Kh_Takhsis1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
 
             If Not (test_shabake()) Then
-                Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.RightAlign, MessageBoxOptions), MsgBoxStyle.OkOnly)
+                Pmsgbox.ShowMessage(1, " کد شماره " & t1.Text & " توسط کاربر " & namekarbar & " باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 t1.Focus()
                 Exit Sub
             End If
