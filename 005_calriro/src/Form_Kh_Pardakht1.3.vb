@@ -33,10 +33,10 @@ Partial Public Class Form_Kh_Pardakht1
         adp.SelectCommand.Parameters.AddWithValue("@code_dy", If(set_data.code_dy, ""))
         adp.SelectCommand.CommandType = CommandType.Text
         adp.Fill(ds, "sal_mali1")
-        Dim tt, tt2 As Integer
+        Dim dif1, dif2 As Integer
         Try
-            tt = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds.Tables("sal_mali1").Rows(0)(2).ToString))
-            tt2 = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds.Tables("sal_mali1").Rows(0)(3).ToString))
+            dif1 = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds.Tables("sal_mali1").Rows(0)(2).ToString))
+            dif2 = DateDiff("d", shamsi_to_miliadi.tabdil(t2.Text), shamsi_to_miliadi.tabdil(ds.Tables("sal_mali1").Rows(0)(3).ToString))
         Catch EX As Exception
 
         End Try
