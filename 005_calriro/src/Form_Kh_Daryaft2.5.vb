@@ -14,7 +14,7 @@ Partial Public Class Form_Kh_Daryaft2
             DataGridView1.EndEdit()
         Catch ex As Exception
         End Try
-        Dim t3 As Boolean = False
+        Dim etelaat_sahih As Boolean = False
         If ch1.Checked = True Then
             If Trim(t6.Text) = "" Then
                 Tab2.SelectedTabIndex = 0
@@ -166,10 +166,10 @@ Partial Public Class Form_Kh_Daryaft2
             If date1() = False Then t2.Focus() : Exit Function
             If Val(Replace(t17.Text, ",", "")) = 0 And Val(Replace(t13.Text, ",", "")) = 0 Then Pmsgbox.ShowMessage(1, "اطلاعات کامل وارد نشده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) : Exit Function
 
-            t3 = True
+            etelaat_sahih = True
 
         End If
-        Return t3
+        Return etelaat_sahih
     End Function
 
 End Class
