@@ -15,7 +15,7 @@ Partial Public Class Form_Kh_Pardakht1
         Catch ex As Exception
 
         End Try
-        Dim a As Boolean = False
+        Dim etelaat_sahih As Boolean = False
 
         If ch1.Checked = True Then
             If Trim(t6.Text) = "" Then
@@ -209,10 +209,10 @@ Partial Public Class Form_Kh_Pardakht1
 
 
 
-        a = True
+        etelaat_sahih = True
 
 
-        Return a
+        Return etelaat_sahih
     End Function
 
 End Class
