@@ -18,9 +18,9 @@ Partial Public Class Form_Kh_Odat
     ''' lookups and updates outside the Try blocks propagate to the caller.
     ''' </summary>
     Private Function sabt_ereor() As Boolean
-        ' An early Exit Function returns the default Boolean, False. A is set to True only after
+        ' An early Exit Function returns the default Boolean, False. etelaat_sahih is set to True only after
         ' every row has been processed.
-        Dim A As Boolean = False
+        Dim etelaat_sahih As Boolean = False
         ' ### check date control ###
         If Not (date1()) Then Exit Function
 
@@ -318,8 +318,8 @@ Partial Public Class Form_Kh_Odat
         End If
 
         ' All ticked rows have been processed and every link insert succeeded.
-        A = True
-        Return A
+        etelaat_sahih = True
+        Return etelaat_sahih
 
     End Function
 
