@@ -115,15 +115,15 @@ Partial Public Class Form_Kh_Vosol1
                     Exit Sub
                 End If
 
-                Dim tt As DataTable = New DataTable
-                tt = objDbfunctions.FunQry("select sabt_m from sanad1 where  code_s =" & Val(t3.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
+                Dim dt_sabt As DataTable = New DataTable
+                dt_sabt = objDbfunctions.FunQry("select sabt_m from sanad1 where  code_s =" & Val(t3.Text) & " and salmali=" & Val(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
                 ' With no voucher header row, the return stops without a message.
-                If tt.Rows.Count < 1 Then
+                If dt_sabt.Rows.Count < 1 Then
                     Exit Sub
                 End If
                 ' sabt_m True means the voucher is finalised, and it must be returned before this
                 ' form.
-                If tt.Rows(0).Item(0) = True Then
+                If dt_sabt.Rows(0).Item(0) = True Then
 
                     Pmsgbox.ShowMessage(1, "  سند شماره  " + t3.Text + " ثبت شده است لطفا سند فوق را برگشت دهید  ", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
