@@ -272,9 +272,9 @@ Partial Public Class Form_Kh_Vosol1
         Catch ex As Exception
 
         End Try
-        Dim ff As New DataGridViewCellStyle
-        ff.BackColor = Color.WhiteSmoke
-        DataGridView1.AlternatingRowsDefaultCellStyle = ff
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
     End Sub
 #Region "not nesasery"
     Private Sub Form_Kh_Daryaft_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
