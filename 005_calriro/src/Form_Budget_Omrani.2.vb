@@ -114,16 +114,16 @@ Partial Public Class Form_Budget_Omrani
     End Sub
 
     Private Sub dg_show()
-        Dim a As String
+        Dim where1 As String
         Dim tbl As New DataTable
         Dim s As String
         Dim where As String = ""
-        a = ""
+        where1 = ""
         If set_narmafzar.NoeMali = 3 Then
-            a = "  and code_k=3 and code_g=7  "
+            where1 = "  and code_k=3 and code_g=7  "
             where = " code_k=3 and code_g=7 and "
         Else
-            a = "  and code_k=3 and code_g=8  "
+            where1 = "  and code_k=3 and code_g=8  "
             where = " code_k=3 and code_g=8 and "
         End If
 
@@ -133,7 +133,7 @@ Partial Public Class Form_Budget_Omrani
         s = s + " ,(SELECT  top(1)  name_t FROM tafsili_hasab as a3 where a.salmali=salmali and  a.code_dy=code_dy   and  a.code_da=code_da   and  a.code_g=code_g     and  a.code_k=code_k  and  a.code_m=code_m    and  a.code_t=code_t   )  as name3  "
         s = s + " from tafsili_hasab2 as a   where " + where + "  code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and salmali=" & Val(id_salmali) & s1 + s2 + "  "
 
-        s = s + " union select '' as a,'','جمع',sum(" + noe_filde + "etabar_pishnahadi) ,'0', '0','0','0','0','2' as noe,(select round( sum(mab_bad-mab_bas)/" + CStr(TagsimArgam) + ",0)  from sanad  where  noe<>1 and noe<>2 and  code_g='" + CStr(CodeGHazine) + "' and code_k=3   and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and salmali=" & Val(id_salmali) & ") as maba,'','',''  from budje_pishnahadi_hazineomrani_manabetamin where code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and salmali=" & Val(id_salmali) & s1 + s2 + a + " order by noe ,code_h "
+        s = s + " union select '' as a,'','جمع',sum(" + noe_filde + "etabar_pishnahadi) ,'0', '0','0','0','0','2' as noe,(select round( sum(mab_bad-mab_bas)/" + CStr(TagsimArgam) + ",0)  from sanad  where  noe<>1 and noe<>2 and  code_g='" + CStr(CodeGHazine) + "' and code_k=3   and code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and salmali=" & Val(id_salmali) & ") as maba,'','',''  from budje_pishnahadi_hazineomrani_manabetamin where code_a='" + code_a + "'  and code_sh='" + code_sh + "' and code_b='" + code_b + "' and code_da='" + code_da + "' and code_dy='" + code_dy + "' and salmali=" & Val(id_salmali) & s1 + s2 + where1 + " order by noe ,code_h "
 
         tbl = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
 
