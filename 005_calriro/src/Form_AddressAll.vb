@@ -61,9 +61,9 @@ Public Class Form_AddressAll
         Next
         ButtonSabt.Enabled = Account
         If Account Then
-            Dim a As DataTable = ParamTable("select * from AddressAll where" & Key, Values())
-            If a.Rows.Count > 0 Then
-                Dim r As DataRow = a.Rows(0)
+            Dim dt As DataTable = ParamTable("select * from AddressAll where" & Key, Values())
+            If dt.Rows.Count > 0 Then
+                Dim r As DataRow = dt.Rows(0)
                 te1.Text = r("name").ToString.Trim : te2.Text = r("nam").ToString.Trim : te5.Text = r("ShMeli").ToString.Trim
                 te6.Text = r("CodePosti").ToString.Trim : te8.Text = r("ShEgtesadi").ToString.Trim : te7.Text = r("Address").ToString.Trim
             End If
