@@ -251,7 +251,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
 
         ' With no rows, Excel is never started.
         If dtab.Rows.Count < 1 Then Return
-        Dim A2 As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim oldCI As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         ' Excel automation can fail when the thread culture differs from Excel's own, so en-US is
         ' set before the application is created.
         System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
@@ -321,7 +321,7 @@ Partial Public Class Form_Budget_Mosavab_Daramad1
             appXL.Quit()
             appXL = Nothing
         End If
-        System.Threading.Thread.CurrentThread.CurrentCulture = A2
+        System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
     End Sub
 
 End Class
