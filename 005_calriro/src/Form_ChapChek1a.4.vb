@@ -46,9 +46,9 @@ Partial Public Class Form_ChapChek1a
         d_a = Trim(dt.Rows(0).Item(1).ToString)
         Report2.SetParameterValue("date_a", d_a)
 
-        Dim mm As String
-        mm = Val(Trim(dt.Rows(0).Item(0).ToString)).ToString()
-        Report2.SetParameterValue("mab_a", "#" & Val(mm).ToString("N0") & "#")
+        Dim mablag As String
+        mablag = Val(Trim(dt.Rows(0).Item(0).ToString)).ToString()
+        Report2.SetParameterValue("mab_a", "#" & Val(mablag).ToString("N0") & "#")
         Report2.SetParameterValue("date_h", h_date)
         Report2.SetParameterValue("mab_h", "#" & adad3)
         Dim s_23 As String
@@ -157,11 +157,11 @@ Partial Public Class Form_ChapChek1a
         d_a = Trim(dt.Rows(0).Item(1).ToString)
         Report2.SetParameterValue("date_a", d_a)
 
-        Dim mm As String
-        mm = Val(Trim(dt.Rows(0).Item(0).ToString)).ToString()
+        Dim mablag As String
+        mablag = Val(Trim(dt.Rows(0).Item(0).ToString)).ToString()
         ' N0 groups the digits by the current culture. Example: 1250000 prints as #1,250,000# with
         ' a comma separator.
-        Report2.SetParameterValue("mab_a", "#" & Val(mm).ToString("N0") & "#")
+        Report2.SetParameterValue("mab_a", "#" & Val(mablag).ToString("N0") & "#")
         Report2.SetParameterValue("date_h", h_date)
         Report2.SetParameterValue("mab_h", "#" & adad3)
         Dim s_23 As String
