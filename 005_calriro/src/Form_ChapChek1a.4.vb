@@ -75,28 +75,28 @@ Partial Public Class Form_ChapChek1a
             Dim report_O5 As String = Report2.ReportDefinition.Sections(0).ReportObjects(4).Name
             Dim report_O6 As String = Report2.ReportDefinition.Sections(0).ReportObjects(2).Name
 
-            Dim w, w2 As Integer
+            Dim leftMargin, w2 As Integer
 
             ' Same centring rule as the other print path. Indexes 5, 4, 3, 0 and 1 must stay the
             ' amount, date, amount-in-words, payee and second-date objects of this report.
-            w = Int((21 - Val(h_ch)) * 566.82572 / 2)
-            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = w
-            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = w + Int(Val(h_mab_nagde) * 566.82572)
+            leftMargin = Int((21 - Val(h_ch)) * 566.82572 / 2)
+            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin
+            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(h_mab_nagde) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(v_ch - v_mab_nagde - 5) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(4).Left = w + Int(Val(h_date_a) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(h_date_a) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(v_ch - v_date_a) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(3).Left = w + Int(Val(h_mab_h) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin + Int(Val(h_mab_h) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(3).Top = Int(Val(v_ch - v_mab_h) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(0).Left = w + Int(Val(h_vagh) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(h_vagh) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(v_ch - v_vagh) * 566.82572)
 
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(1).Left = w + Int(Val(h_date_h) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(h_date_h) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
-            w2 = w + Int(Val(h_date_h) * 566.82572)
+            w2 = leftMargin + Int(Val(h_date_h) * 566.82572)
             Form_gozaresh.CrystalReportViewer1.ReportSource = Report2
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
@@ -194,34 +194,34 @@ Partial Public Class Form_ChapChek1a
             Dim report_O5 As String = Report2.ReportDefinition.Sections(0).ReportObjects(4).Name
             Dim report_O6 As String = Report2.ReportDefinition.Sections(0).ReportObjects(2).Name
 
-            Dim w, w2 As Integer
+            Dim leftMargin, w2 As Integer
 
             ' Each field is placed by its index in section 0 of the report, not by its name, so
-            ' reordering objects in the report designer moves the wrong field. Horizontal offset w
+            ' reordering objects in the report designer moves the wrong field. Horizontal offset leftMargin
             ' centres a cheque of width h_ch within 21 units. Example: h_ch = 17 gives Int(4 *
             ' 566.82572 / 2) = 1133.
-            w = Int((21 - Val(h_ch)) * 566.82572 / 2)
-            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = w
-            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = w + Int(Val(h_mab_nagde) * 566.82572)
+            leftMargin = Int((21 - Val(h_ch)) * 566.82572 / 2)
+            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin
+            Report2.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(h_mab_nagde) * 566.82572)
             ' Tops count down from the cheque height v_ch. The numeric amount is shifted by a
             ' further 5 units. Example: v_ch = 8 and v_mab_nagde = 2 give Int(1 * 566.82572) =
             ' 566.
             Report2.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(v_ch - v_mab_nagde - 5) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(4).Left = w + Int(Val(h_date_a) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(h_date_a) * 566.82572)
             ' Example: v_ch = 8 and v_date_a = 6 give Top = Int(2 * 566.82572) = 1133.
             Report2.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(v_ch - v_date_a) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(3).Left = w + Int(Val(h_mab_h) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin + Int(Val(h_mab_h) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(3).Top = Int(Val(v_ch - v_mab_h) * 566.82572)
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(0).Left = w + Int(Val(h_vagh) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(h_vagh) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(v_ch - v_vagh) * 566.82572)
 
 
-            Report2.ReportDefinition.Sections(0).ReportObjects(1).Left = w + Int(Val(h_date_h) * 566.82572)
+            Report2.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(h_date_h) * 566.82572)
             Report2.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
-            w2 = w + Int(Val(h_date_h) * 566.82572)
+            w2 = leftMargin + Int(Val(h_date_h) * 566.82572)
             Form_gozaresh.CrystalReportViewer1.ReportSource = Report2
             Form_gozaresh.CrystalReportViewer1.PrintReport()
 
