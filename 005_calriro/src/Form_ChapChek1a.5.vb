@@ -6,7 +6,7 @@ Partial Public Class Form_ChapChek1a
     Inherits System.Windows.Forms.Form
 
     Private Sub چاپعمودیفرمتجدید4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles چاپعمودیفرمتجدید4ToolStripMenuItem.Click
-        Dim TOP As Integer
+        Dim leftMargin As Integer
         Dim r As New chek_malat_aslinewT2
         ' Every field below comes from the first row, so at least one row must match. Single
         ' quotes are doubled to keep the text literals intact.
@@ -73,35 +73,35 @@ Partial Public Class Form_ChapChek1a
             k = r.ReportDefinition.Sections(0).ReportObjects(6).Name
 
             '-------------------------
-            TOP = Int((21 - Val(h_ch)) * 566.82572 / 2)
+            leftMargin = Int((21 - Val(h_ch)) * 566.82572 / 2)
 
-            r.ReportDefinition.Sections(0).ReportObjects(5).Left = TOP
-            r.ReportDefinition.Sections(0).ReportObjects(5).Left = TOP + Int(Val(h_mab_nagde) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin
+            r.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(h_mab_nagde) * 566.82572)
             ' Each Top is the field's offset counted back from v_ch; this field alone is raised 5
             ' more units. For v_ch = 8 and v_mab_nagde = 2: (8 - 2 - 5) × 566.82572 = 566.
             r.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(v_ch - v_mab_nagde - 5) * 566.82572)
 
-            r.ReportDefinition.Sections(0).ReportObjects(6).Left = TOP + Int(Val(h_ShMelli) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(6).Left = leftMargin + Int(Val(h_ShMelli) * 566.82572)
             r.ReportDefinition.Sections(0).ReportObjects(6).Top = Int(Val(v_ch - v_ShMelli) * 566.82572)
 
             '-----------------------
 
-            r.ReportDefinition.Sections(0).ReportObjects(4).Left = TOP + Int(Val(h_date_a) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(h_date_a) * 566.82572)
             r.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(v_ch - v_date_a) * 566.82572)
 
-            r.ReportDefinition.Sections(0).ReportObjects(3).Left = TOP + Int(Val(h_mab_h) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin + Int(Val(h_mab_h) * 566.82572)
             r.ReportDefinition.Sections(0).ReportObjects(3).Top = Int(Val(v_ch - v_mab_h) * 566.82572)
 
-            r.ReportDefinition.Sections(0).ReportObjects(0).Left = TOP + Int(Val(h_vagh) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(h_vagh) * 566.82572)
             r.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(v_ch - v_vagh) * 566.82572)
 
-            r.ReportDefinition.Sections(0).ReportObjects(1).Left = TOP + Int(Val(h_date_h) * 566.82572)
+            r.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(h_date_h) * 566.82572)
             r.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(v_ch - v_date_h) * 566.82572)
 
 
             '--------------
             Dim te As Integer
-            te = TOP + Int(Val(h_date_h) * 566.82572)
+            te = leftMargin + Int(Val(h_date_h) * 566.82572)
 
             Form_gozaresh.CrystalReportViewer1.ReportSource = r
 
