@@ -283,7 +283,7 @@ Partial Public Class Form_ChapChek1a
 
 
             Dim nasme_moshtarekdate_a1, Namemahal_date_a2, Namemablagh_a1, nasme_moshtarekdate_h, nasme_moshtarekmablagh_h, NameVaghogher_h As String
-            Dim h_Dif_date_a2 As Integer
+            Dim leftMargin As Integer
             ' Section 0 objects are addressed by position 0 to 5, so reordering objects in the
             ' report design makes each saved pair place a different field.
             nasme_moshtarekdate_a1 = report.ReportDefinition.Sections(0).ReportObjects(0).Name
@@ -296,24 +296,24 @@ Partial Public Class Form_ChapChek1a
             ' The horizontal offset is half of what h_ch falls short of 21. With h_ch = 17 it is
             ' Int(4 * 566.82572 / 2) = 1133, and each field's Left adds its own h value times the
             ' factor to that.
-            h_Dif_date_a2 = Int((21 - Val(h_ch)) * 566.82572 / 2)
-            report.ReportDefinition.Sections(0).ReportObjects(5).Left = Int(h_Dif_date_a2)
-            report.ReportDefinition.Sections(0).ReportObjects(5).Left = Int(h_Dif_date_a2 + Val(h_mab_nagde) * 566.82572)
+            leftMargin = Int((21 - Val(h_ch)) * 566.82572 / 2)
+            report.ReportDefinition.Sections(0).ReportObjects(5).Left = Int(leftMargin)
+            report.ReportDefinition.Sections(0).ReportObjects(5).Left = Int(leftMargin + Val(h_mab_nagde) * 566.82572)
             ' Only this field takes five extra units off its Top. For example, v_ch = 8 and
             ' v_mab_nagde = 1 give Int((8 - 1 - 5) * 566.82572) = 1133.
             report.ReportDefinition.Sections(0).ReportObjects(5).Top = Int((v_ch - v_mab_nagde - 5) * 566.82572)
-            report.ReportDefinition.Sections(0).ReportObjects(4).Left = Int(h_Dif_date_a2 + Val(h_date_a) * 566.82572)
+            report.ReportDefinition.Sections(0).ReportObjects(4).Left = Int(leftMargin + Val(h_date_a) * 566.82572)
             ' Top is measured down from v_ch, so a larger vertical value moves the field up. For
             ' example, v_ch = 8 and v_date_a = 6 give Int(2 * 566.82572) = 1133.
             report.ReportDefinition.Sections(0).ReportObjects(4).Top = Int((v_ch - v_date_a) * 566.82572)
-            report.ReportDefinition.Sections(0).ReportObjects(3).Left = Int(h_Dif_date_a2 + Val(h_mab_h) * 566.82572)
+            report.ReportDefinition.Sections(0).ReportObjects(3).Left = Int(leftMargin + Val(h_mab_h) * 566.82572)
             report.ReportDefinition.Sections(0).ReportObjects(3).Top = Int((v_ch - v_mab_h) * 566.82572)
-            report.ReportDefinition.Sections(0).ReportObjects(0).Left = Int(h_Dif_date_a2 + Val(h_vagh) * 566.82572)
+            report.ReportDefinition.Sections(0).ReportObjects(0).Left = Int(leftMargin + Val(h_vagh) * 566.82572)
             report.ReportDefinition.Sections(0).ReportObjects(0).Top = Int((v_ch - v_vagh) * 566.82572)
-            report.ReportDefinition.Sections(0).ReportObjects(1).Left = Int(h_Dif_date_a2 + Val(h_date_h) * 566.82572)
+            report.ReportDefinition.Sections(0).ReportObjects(1).Left = Int(leftMargin + Val(h_date_h) * 566.82572)
             report.ReportDefinition.Sections(0).ReportObjects(1).Top = Int((v_ch - v_date_h) * 566.82572)
             Dim rightMOB As Integer
-            rightMOB = Int(h_Dif_date_a2 + Val(h_date_h) * 566.82572)
+            rightMOB = Int(leftMargin + Val(h_date_h) * 566.82572)
 
             ' Any failure while placing objects or printing is caught and shown in a
             ' message.
