@@ -138,14 +138,14 @@ Partial Public Class Form_Kh_Nagd
         If CheckBox2.Checked = True Then
 
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                Dim x As Boolean = False
+                Dim tik_shode As Boolean = False
                 Try
-                    x = DataGridView1.Rows(i).Cells(8).Value
+                    tik_shode = DataGridView1.Rows(i).Cells(8).Value
                 Catch ex As Exception
 
                 End Try
                 If chek_in_sandog(i, 3, Trim(DataGridView1.Rows(i).Cells(43).Value.ToString)) = True Then
-                    If x <> True Then sabt_kol(i)
+                    If tik_shode <> True Then sabt_kol(i)
                 End If
 
             Next
@@ -158,14 +158,14 @@ Partial Public Class Form_Kh_Nagd
 
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
 
-                Dim x As Boolean = False
+                Dim tik_shode As Boolean = False
                 Try
-                    x = DataGridView1.Rows(i).Cells(8).Value
+                    tik_shode = DataGridView1.Rows(i).Cells(8).Value
                 Catch ex As Exception
 
                 End Try
                 If chek_in_bank(i, 3) = True Then
-                    If x = True Then delete_koli(i)
+                    If tik_shode = True Then delete_koli(i)
                 End If
 
             Next
