@@ -223,57 +223,57 @@ Partial Public Class Form_Kh_Darkhast1
             For i = 0 To dt.Rows.Count - 1
 
 
-                Dim ss As String = ""
-                ss = dt.Rows(i).Item("name_k").ToString.Trim
+                Dim namehesab As String = ""
+                namehesab = dt.Rows(i).Item("name_k").ToString.Trim
                 If dt.Rows(i).Item("name_k").ToString.Trim <> "" Then
-                    ss = dt.Rows(i).Item("name_k").ToString.Trim
+                    namehesab = dt.Rows(i).Item("name_k").ToString.Trim
                 End If
 
                 If dt.Rows(i).Item("name_m").ToString.Trim <> "" Then
-                    ss &= "/" + dt.Rows(i).Item("name_m").ToString.Trim
+                    namehesab &= "/" + dt.Rows(i).Item("name_m").ToString.Trim
 
 
                 End If
 
                 If dt.Rows(i).Item("name_t").ToString.Trim <> "" Then
-                    ss &= "/" + dt.Rows(i).Item("name_t").ToString.Trim
+                    namehesab &= "/" + dt.Rows(i).Item("name_t").ToString.Trim
 
 
                 End If
 
                 If dt.Rows(i).Item("name_t2").ToString.Trim <> "" Then
-                    ss &= "/" + dt.Rows(i).Item("name_t2").ToString.Trim
+                    namehesab &= "/" + dt.Rows(i).Item("name_t2").ToString.Trim
 
 
                 End If
 
                 If dt.Rows(i).Item("name_g").ToString.Trim <> "" Then
-                    ss &= "/" + dt.Rows(i).Item("name_g").ToString.Trim
+                    namehesab &= "/" + dt.Rows(i).Item("name_g").ToString.Trim
 
 
                 End If
 
                 If dt.Rows(i).Item("name_z").ToString.Trim <> "" Then
-                    ss &= "/" + dt.Rows(i).Item("name_z").ToString.Trim
+                    namehesab &= "/" + dt.Rows(i).Item("name_z").ToString.Trim
 
 
                 End If
                 If dt.Rows(i).Item("code_g").ToString.Trim = "10001" Then
-                    ss = "كمك از محل درآمدهاي عمومي(بابت تعهدات قطعي شده سنواتي )"
+                    namehesab = "كمك از محل درآمدهاي عمومي(بابت تعهدات قطعي شده سنواتي )"
                 End If
                 If dt.Rows(i).Item("code_g").ToString.Trim = "10002" Then
-                    ss = "كمك از محل واگذاري دارايي هاي مالي(بابت تعهدات قطعي شده سنواتي )"
+                    namehesab = "كمك از محل واگذاري دارايي هاي مالي(بابت تعهدات قطعي شده سنواتي )"
                 End If
 
                 If dt.Rows(i).Item("code_g").ToString.Trim = "10003" Then
-                    ss = "كمك از محل منابع عمومي سازمان‌ها، موسسات و شركت‌هاي تابعه (بابت تعهدات قطعي شده سنواتي )"
+                    namehesab = "كمك از محل منابع عمومي سازمان‌ها، موسسات و شركت‌هاي تابعه (بابت تعهدات قطعي شده سنواتي )"
                 End If
 
                 If dt.Rows(i).Item("code_g").ToString.Trim = "10004" Then
-                    ss = "کمک از محل واگذاری دارایی های سرمایه ای (بابت تعهدات قطعی شده سنواتی سرمایه ای )"
+                    namehesab = "کمک از محل واگذاری دارایی های سرمایه ای (بابت تعهدات قطعی شده سنواتی سرمایه ای )"
                 End If
 
-                DataGridView1.CurrentRow.Cells(3).Value = ss
+                DataGridView1.CurrentRow.Cells(3).Value = namehesab
 
             Next
 
