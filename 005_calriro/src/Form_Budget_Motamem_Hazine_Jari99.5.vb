@@ -48,15 +48,15 @@ Partial Public Class Form_Budget_Motamem_Hazine_Jari99
 
                 Try
                     If DataGridView1.Rows.Count > 0 Then
-                        Dim y As Double = 0
+                        Dim jam_mablag As Double = 0
                         ' The loop stops at Count - 2 so the old total is not added into itself:
                         ' rows 100 and 250 give 350.
                         For i = 0 To DataGridView1.Rows.Count - 2
-                            y += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
+                            jam_mablag += Val(DataGridView1.Rows(i).Cells(5).Value.ToString)
                         Next
-                        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(5).Value = y
+                        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(5).Value = jam_mablag
 
-                        TextBoxX4.Text = y
+                        TextBoxX4.Text = jam_mablag
 
                     End If
                 Catch ex As Exception
