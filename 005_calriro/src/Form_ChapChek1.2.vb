@@ -17,7 +17,7 @@ Partial Public Class Form_ChapChek1
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' dt is the form's own, which h_date reads the cheque's date from.
-        Dim k As String
+        Dim mab As String
         Dim g As Integer
         Dim y As Integer
         Try
@@ -76,18 +76,18 @@ Partial Public Class Form_ChapChek1
                                        "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'", ClsFunction.DataType.DataTable)
             If Len(Trim(dt.Rows(0).Item(0).ToString)) > 3 Then
                 If Trim(Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3)))) = "" Then
-                    k = Adad(CDbl(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000")) & " ریال"
+                    mab = Adad(CDbl(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000")) & " ریال"
                 Else
-                    k = Adad(CDbl(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000")) & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
+                    mab = Adad(CDbl(Mid(Trim(dt.Rows(0).Item(0).ToString), 1, Len(Trim(dt.Rows(0).Item(0).ToString)) - 3) & "000")) & " و " & Three(CInt(Mid(Trim(dt.Rows(0).Item(0).ToString), Len(Trim(dt.Rows(0).Item(0).ToString)) - 2, 3))) & " ریال"
                 End If
             Else
-                k = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
+                mab = Three(CInt(Trim(dt.Rows(0).Item(0).ToString))) & " ریال"
             End If
             Dim rptMF As New chek_malat
             rptMF.SetParameterValue("date_a", Trim(dt.Rows(0).Item(1).ToString))
             rptMF.SetParameterValue("mab_a", Format(CDec(Replace(Trim(dt.Rows(0).Item(0).ToString), ",", "")), "###,###,###,###,###,###,###,###") & "###")
             rptMF.SetParameterValue("date_h", h_date())
-            rptMF.SetParameterValue("mab_h", "###" & k)
+            rptMF.SetParameterValue("mab_h", "###" & mab)
             Dim s1 As String = ""
             s1 = Trim(dt.Rows(0).Item(2).ToString) & "###"
 
