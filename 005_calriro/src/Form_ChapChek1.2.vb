@@ -18,7 +18,7 @@ Partial Public Class Form_ChapChek1
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' dt is the form's own, which h_date reads the cheque's date from.
         Dim mab As String
-        Dim g As Integer
+        Dim leftMargin As Integer
         Dim y As Integer
         Try
 
@@ -113,21 +113,21 @@ Partial Public Class Form_ChapChek1
             rd = rptMF.ReportDefinition.Sections(0).ReportObjects(3).Name
             re = rptMF.ReportDefinition.Sections(0).ReportObjects(4).Name
             rd = rptMF.ReportDefinition.Sections(0).ReportObjects(5).Name
-            g = CInt(Int((21 - Val(v_ch)) * 566.82572 / 2))
+            leftMargin = CInt(Int((21 - Val(v_ch)) * 566.82572 / 2))
 
-            rptMF.ReportDefinition.Sections(0).ReportObjects(3).Left = g
-            rptMF.ReportDefinition.Sections(0).ReportObjects(4).Left = g + Int(Val(v_mab_nagde) * 566.82572)
+            rptMF.ReportDefinition.Sections(0).ReportObjects(3).Left = leftMargin
+            rptMF.ReportDefinition.Sections(0).ReportObjects(4).Left = leftMargin + Int(Val(v_mab_nagde) * 566.82572)
             rptMF.ReportDefinition.Sections(0).ReportObjects(4).Top = Int(Val(h_mab_nagde) * 566.82572)
-            rptMF.ReportDefinition.Sections(0).ReportObjects(5).Left = g + Int(Val(v_date_a) * 566.82572 - 2834)
+            rptMF.ReportDefinition.Sections(0).ReportObjects(5).Left = leftMargin + Int(Val(v_date_a) * 566.82572 - 2834)
             rptMF.ReportDefinition.Sections(0).ReportObjects(5).Top = Int(Val(h_date_a) * 566.82572 - 170)
-            rptMF.ReportDefinition.Sections(0).ReportObjects(0).Left = g + Int(Val(v_mab_h) * 566.82572 - 7000)
+            rptMF.ReportDefinition.Sections(0).ReportObjects(0).Left = leftMargin + Int(Val(v_mab_h) * 566.82572 - 7000)
             rptMF.ReportDefinition.Sections(0).ReportObjects(0).Top = Int(Val(h_mab_h) * 566.82572 - 170)
-            rptMF.ReportDefinition.Sections(0).ReportObjects(1).Left = g + Int(Val(v_vagh) * 566.82572 - 7000)
+            rptMF.ReportDefinition.Sections(0).ReportObjects(1).Left = leftMargin + Int(Val(v_vagh) * 566.82572 - 7000)
             rptMF.ReportDefinition.Sections(0).ReportObjects(1).Top = Int(Val(h_vagh) * 566.82572 - 170)
-            rptMF.ReportDefinition.Sections(0).ReportObjects(2).Left = g + Int(Val(v_date_h) * 566.82572 - 6000)
+            rptMF.ReportDefinition.Sections(0).ReportObjects(2).Left = leftMargin + Int(Val(v_date_h) * 566.82572 - 6000)
             rptMF.ReportDefinition.Sections(0).ReportObjects(2).Top = Int(Val(h_date_h) * 566.82572 - 170)
 
-            y = g + Int(Val(h_date_h) * 566.82572)
+            y = leftMargin + Int(Val(h_date_h) * 566.82572)
 
             Me.CrystalReportViewer1.ReportSource = rptMF
 
