@@ -361,17 +361,17 @@ Partial Public Class Form_DaramadTax
     End Function
 
     Function tabdel_harf() As String
-        Dim h As String = ""
+        Dim mab_horofi As String = ""
         If Len(Trim(TextboxX_fensaro4.Text)) > 3 Then
             If Trim(Three(CInt(Mid(Trim(TextboxX_fensaro4.Text), (Len(Trim(TextboxX_fensaro4.Text)) - 2), 3)))) = "" Then
-                h = Adad(CDbl((Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000"))) & " ریال"
+                mab_horofi = Adad(CDbl((Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000"))) & " ریال"
             Else
-                h = Adad(CDbl(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000")) & " و " & Three(CInt(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3))) & " ریال"
+                mab_horofi = Adad(CDbl(Mid(Trim(TextboxX_fensaro4.Text), 1, Len(Trim(TextboxX_fensaro4.Text)) - 3) & "000")) & " و " & Three(CInt(Mid(Trim(TextboxX_fensaro4.Text), Len(Trim(TextboxX_fensaro4.Text)) - 2, 3))) & " ریال"
             End If
         Else
-            h = Three(CInt((Trim(CStr(Val(TextboxX_fensaro4.Text)))))) & " ریال"
+            mab_horofi = Three(CInt((Trim(CStr(Val(TextboxX_fensaro4.Text)))))) & " ریال"
         End If
-        Return h
+        Return mab_horofi
     End Function
 
 End Class
