@@ -46,25 +46,25 @@ Partial Public Class Form_DarkhastKharid1
             mdir = ""
             objreport.SetParameterValue("TadadAshar", modPublic.TadadAshar)
             objreport.SetParameterValue("TadadMablagVahed", modPublic.TadadMablagVahed)
-            Dim ddd As String
+            Dim tarikh As String
             ' Single quotes in the date are doubled so the date stays inside the SQL string
             ' literals. The dates are compared as text, so t2 must use the same layout as date_as
             ' and date_ta, for example "1399/05/12".
-            ddd = Replace(Me.t2.Text, "'", "''")
+            tarikh = Replace(Me.t2.Text, "'", "''")
             ' This finds a storekeeper whose validity range covers the request date. Only the
             ' first matching row is used. If no row matches, the title and name stay empty on the
             ' voucher.
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem1 = Trim(tbl.Rows(0).Item(0).ToString)
                 name1 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem2 = Trim(tbl.Rows(0).Item(0).ToString)
                 name2 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem3 = Trim(tbl.Rows(0).Item(0).ToString)
                 name3 = Trim(tbl.Rows(0).Item(1).ToString)
@@ -102,20 +102,20 @@ Partial Public Class Form_DarkhastKharid1
             mdir = ""
             objreport.SetParameterValue("TadadAshar", modPublic.TadadAshar)
             objreport.SetParameterValue("TadadMablagVahed", modPublic.TadadMablagVahed)
-            Dim ddd As String
+            Dim tarikh As String
 
-            ddd = Replace(Me.t2.Text, "'", "''")
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tarikh = Replace(Me.t2.Text, "'", "''")
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'انباردار'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem1 = Trim(tbl.Rows(0).Item(0).ToString)
                 name1 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'تدارکات'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem2 = Trim(tbl.Rows(0).Item(0).ToString)
                 name2 = Trim(tbl.Rows(0).Item(1).ToString)
             End If
-            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & ddd & "' and date_ta>='" & ddd & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
+            tbl = objDbfunctions.FunQryَAsli("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم'  and code_a='0'  and code_sh='0' and code_b='0' and code_da='0' and code_dy='0'  ", ClsFunction.DataType.DataTable)
             If tbl.Rows.Count > 0 Then
                 sem3 = Trim(tbl.Rows(0).Item(0).ToString)
                 name3 = Trim(tbl.Rows(0).Item(1).ToString)
