@@ -403,13 +403,13 @@ Partial Public Class Form_DarkhastKharid1
                 sdel2.Parameters.AddWithValue("@salmali", codesalmali)
 
                 sdel2.ExecuteNonQuery()
-                Dim tt As Integer
+                Dim code_darkhast As Integer
 
-                tt = Val(t1.Text)
+                code_darkhast = Val(t1.Text)
                 ' Clearing and then resetting t1 changes its text twice, so any TextChanged
                 ' handling runs again for the same code.
                 t1.Clear()
-                t1.Text = tt
+                t1.Text = code_darkhast
                 ' The request is opened again as registered (TextBox10), as Enter in its number opens it.
                 insert1_aval()
             Else
