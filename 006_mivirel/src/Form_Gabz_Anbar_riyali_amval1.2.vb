@@ -133,17 +133,17 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
 
                         cmd.ExecuteNonQuery()
 
-                        Dim a, b As Integer
+                        Dim code_g, code_h As Integer
 
                         ' Both codes are captured as numbers before the boxes are rewritten, so
                         ' sabt_havale runs with their Val form.
-                        a = Val(TextBox1.Text)
+                        code_g = Val(TextBox1.Text)
 
-                        b = Val(TextBox6.Text)
+                        code_h = Val(TextBox6.Text)
 
                         Me.TextBox1.Clear()
-                        Me.TextBox1.Text = a
-                        TextBox6.Text = b
+                        Me.TextBox1.Text = code_g
+                        TextBox6.Text = code_h
 
                         sabt_havale()
                     End If
