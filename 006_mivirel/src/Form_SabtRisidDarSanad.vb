@@ -361,7 +361,7 @@ Public Class Form_SabtRisidDarSanad
             If dtcheck.Rows.Count > 0 Then
 
 
-                Dim aa() As String = {" SELECT g_anbar2. noe,   g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
+                Dim qury() As String = {" SELECT g_anbar2. noe,   g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
   "  Darkhastkharid2.k2, Darkhastkharid2.m2, Darkhastkharid2.t12, Darkhastkharid2.t22, Darkhastkharid2.v12, Darkhastkharid2.v22, Darkhastkharid2.g3, Darkhastkharid2.k3,    " & _
   "  Darkhastkharid2.m3, Darkhastkharid2.t13, Darkhastkharid2.t23, Darkhastkharid2.v13, Darkhastkharid2.v23, Darkhastkharid2.g4, Darkhastkharid2.k4, Darkhastkharid2.m4,    " & _
   " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, g_anbar2.code_g, g_anbar2.noe,sum(round( g_anbar2.tadad * g_anbar2.mab_v,0 )) as Mab, Darkhastkharid2.m11, Darkhastkharid2.m21, Darkhastkharid2.m31, Darkhastkharid2.m12, Darkhastkharid2.m22, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
@@ -371,11 +371,11 @@ Public Class Form_SabtRisidDarSanad
   "  Darkhastkharid2.m3, Darkhastkharid2.t13, Darkhastkharid2.t23, Darkhastkharid2.v13, Darkhastkharid2.v23, Darkhastkharid2.g4, Darkhastkharid2.k4, Darkhastkharid2.m4,    " & _
   " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, Darkhastkharid2.m11, Darkhastkharid2.m21, Darkhastkharid2.m31, Darkhastkharid2.m12, Darkhastkharid2.m22, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
   "  Darkhastkharid2.m23, Darkhastkharid2.m33, Darkhastkharid2.m14, Darkhastkharid2.m24, Darkhastkharid2.m34 "}
-                calriro.set_data.Qury = String.Concat(aa)
+                calriro.set_data.Qury = String.Concat(qury)
 
                 ' Same as Qury, except that g1, k1, m1, t11, t21, v11, v21, m11, m21, m31, m12 and
                 ' m22 are returned as 0.
-                Dim bb() As String = {" SELECT g_anbar2. noe,   g_anbar2. code_a,    0 as g1,   0 as k1,   0 as m1,   0 as t11,  0 as t21,   0 as v11,   0 as v21, Darkhastkharid2.g2,  " & _
+                Dim qurybas() As String = {" SELECT g_anbar2. noe,   g_anbar2. code_a,    0 as g1,   0 as k1,   0 as m1,   0 as t11,  0 as t21,   0 as v11,   0 as v21, Darkhastkharid2.g2,  " & _
   "  Darkhastkharid2.k2, Darkhastkharid2.m2, Darkhastkharid2.t12, Darkhastkharid2.t22, Darkhastkharid2.v12, Darkhastkharid2.v22, Darkhastkharid2.g3, Darkhastkharid2.k3,    " & _
   "  Darkhastkharid2.m3, Darkhastkharid2.t13, Darkhastkharid2.t23, Darkhastkharid2.v13, Darkhastkharid2.v23, Darkhastkharid2.g4, Darkhastkharid2.k4, Darkhastkharid2.m4,    " & _
   " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, g_anbar2.code_g, g_anbar2.noe,sum(round( g_anbar2.tadad * g_anbar2.mab_v,0 )) as Mab,0 As  m11,0 As m21, 0 As  m31, 0 As m12, 0 As m22, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
@@ -386,23 +386,23 @@ Public Class Form_SabtRisidDarSanad
   " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
   "  Darkhastkharid2.m23, Darkhastkharid2.m33, Darkhastkharid2.m14, Darkhastkharid2.m24, Darkhastkharid2.m34   "}
 
-                calriro.set_data.Qurybas = String.Concat(bb)
+                calriro.set_data.Qurybas = String.Concat(qurybas)
             Else
-                Dim aa() As String = {" SELECT  g_anbar2. noe,  g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
+                Dim qury() As String = {" SELECT  g_anbar2. noe,  g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
     "  Darkhastkharid2.k2, Darkhastkharid2.m2, Darkhastkharid2.t12, Darkhastkharid2.t22, Darkhastkharid2.v12, Darkhastkharid2.v22, Darkhastkharid2.g3, Darkhastkharid2.k3,    " & _
     "  Darkhastkharid2.m3, Darkhastkharid2.t13, Darkhastkharid2.t23, Darkhastkharid2.v13, Darkhastkharid2.v23, Darkhastkharid2.g4, Darkhastkharid2.k4, Darkhastkharid2.m4,    " & _
     " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, g_anbar2.code_g, g_anbar2.noe,round( g_anbar2.tadad * g_anbar2.mab_v,0 ) as Mab, Darkhastkharid2.m11, Darkhastkharid2.m21, Darkhastkharid2.m31, Darkhastkharid2.m12, Darkhastkharid2.m22, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
     "  Darkhastkharid2.m23, Darkhastkharid2.m33, Darkhastkharid2.m14, Darkhastkharid2.m24, Darkhastkharid2.m34  FROM            Darkhastkharid2 INNER JOIN  " & _
     "   g_anbar2 ON Darkhastkharid2.salmali = g_anbar2.salmali AND Darkhastkharid2.code_g = g_anbar2.code_gKh AND Darkhastkharid2.r = g_anbar2.rKh where g_anbar2.salmali='" & codesalmali & "'   and ( " & sharh & " ) "}
-                calriro.set_data.Qury = String.Concat(aa)
+                calriro.set_data.Qury = String.Concat(qury)
 
-                Dim bb() As String = {" SELECT  g_anbar2. noe,  g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
+                Dim qurybas() As String = {" SELECT  g_anbar2. noe,  g_anbar2. code_a,    Darkhastkharid2.g1, Darkhastkharid2.k1, Darkhastkharid2.m1, Darkhastkharid2.t11, Darkhastkharid2.t21, Darkhastkharid2.v11, Darkhastkharid2.v21, Darkhastkharid2.g2,  " & _
   "  Darkhastkharid2.k2, Darkhastkharid2.m2, Darkhastkharid2.t12, Darkhastkharid2.t22, Darkhastkharid2.v12, Darkhastkharid2.v22, Darkhastkharid2.g3, Darkhastkharid2.k3,    " & _
   "  Darkhastkharid2.m3, Darkhastkharid2.t13, Darkhastkharid2.t23, Darkhastkharid2.v13, Darkhastkharid2.v23, Darkhastkharid2.g4, Darkhastkharid2.k4, Darkhastkharid2.m4,    " & _
   " Darkhastkharid2.t14, Darkhastkharid2.t24, Darkhastkharid2.v14, Darkhastkharid2.v24, g_anbar2.code_g, g_anbar2.noe,round( g_anbar2.tadad * g_anbar2.mab_v,0 ) as Mab, Darkhastkharid2.m11, Darkhastkharid2.m21, Darkhastkharid2.m31, Darkhastkharid2.m12, Darkhastkharid2.m22, Darkhastkharid2.m32, Darkhastkharid2.m13,  " & _
   "  Darkhastkharid2.m23, Darkhastkharid2.m33, Darkhastkharid2.m14, Darkhastkharid2.m24, Darkhastkharid2.m34  FROM            Darkhastkharid2 INNER JOIN  " & _
   "   g_anbar2 ON Darkhastkharid2.salmali = g_anbar2.salmali AND Darkhastkharid2.code_g = g_anbar2.code_gKh AND Darkhastkharid2.r = g_anbar2.rKh where g_anbar2.salmali='" & codesalmali & "'   and ( " & sharh & " ) "}
-                calriro.set_data.Qurybas = String.Concat(bb)
+                calriro.set_data.Qurybas = String.Concat(qurybas)
             End If
 
             calriro.set_data.id_salmali = codesalmali
