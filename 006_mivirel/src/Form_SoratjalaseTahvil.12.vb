@@ -41,21 +41,21 @@ Partial Public Class Form_SoratjalaseTahvil
                     ' descending: if row 3 became 4 while an old 4 still existed, the next pass
                     ' would move both. Example: rows 1..5 with row 3 current. The updates are 5→6,
                     ' 4→5, 3→4, and the insert then takes 3.
-                    Dim aa As Integer
+                    Dim radif As Integer
                     ' Assumes r runs 1..Rows.Count with no gaps, so the row count is the highest
                     ' row number.
-                    Dim bb As Integer = DataGridView1.Rows.Count
-                    Dim cc As Integer = DataGridView1.CurrentRow.Cells(0).Value
-                    For aa = bb To cc Step -1
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                    Dim radif_jari As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                    For radif = radif_akhar To radif_jari Step -1
 
                         Dim command As New SqlClient.SqlCommand
                         command.Connection = Form_voroda.con
                         ' shartsalmalideh is either empty or a fiscal-year filter that ends in
                         ' "and", so it must sit right before "code_a=". Otherwise the WHERE clause
                         ' breaks.
-                        command.CommandText = " update SoratjalaseTahvil2 set r=@r  where  noe='b' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g='" & Val(TextBox1.Text) & "' " & " and r='" & aa & "'"
+                        command.CommandText = " update SoratjalaseTahvil2 set r=@r  where  noe='b' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g='" & Val(TextBox1.Text) & "' " & " and r='" & radif & "'"
                         command.CommandType = CommandType.Text
-                        command.Parameters.AddWithValue("@r", aa + 1)
+                        command.Parameters.AddWithValue("@r", radif + 1)
                         command.ExecuteNonQuery()
 
 
@@ -128,19 +128,19 @@ Partial Public Class Form_SoratjalaseTahvil
                         Dim adapter As New SqlClient.SqlDataAdapter
                         Dim ds As New DataSet
 
-                        Dim bb As Integer
+                        Dim radif As Integer
                         ' Close the gap left by the deleted row, shifting each later row down by 1
                         ' in ascending order. Example: delete 3 of 5, then 4→3 and 5→4. The grid
                         ' is not reloaded until db_show, so CurrentRow and Rows.Count still
                         ' describe the state before the delete.
-                        Dim cc As Integer = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) + 1
-                        Dim dd As Integer = DataGridView1.Rows.Count
-                        For bb = cc To dd
+                        Dim radif_aval As Integer = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) + 1
+                        Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                        For radif = radif_aval To radif_akhar
                             Dim command As New SqlClient.SqlCommand
                             command.Connection = Form_voroda.con
-                            command.CommandText = " update SoratjalaseTahvil2 set r=@r  where noe='b' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g='" & Val(TextBox1.Text) & "' " & " and r='" & bb & "'"
+                            command.CommandText = " update SoratjalaseTahvil2 set r=@r  where noe='b' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & " and code_g='" & Val(TextBox1.Text) & "' " & " and r='" & radif & "'"
                             command.CommandType = CommandType.Text
-                            command.Parameters.AddWithValue("@r", bb - 1)
+                            command.Parameters.AddWithValue("@r", radif - 1)
                             command.ExecuteNonQuery()
 
 
