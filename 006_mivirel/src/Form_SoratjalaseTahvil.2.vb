@@ -310,8 +310,8 @@ Partial Public Class Form_SoratjalaseTahvil
             ' Year, month and day are read from fixed positions, so the input must be zero-padded.
             ' ToDateTime throws for an out-of-range month or day, and the Catch turns that into
             ' "0".
-            Dim aa As Date = objShamsi.ToDateTime(ShamsiDate.Substring(0, 4), ShamsiDate.Substring(5, 2), ShamsiDate.Substring(8, 2), 0, 0, 0, 0, System.Globalization.PersianCalendar.PersianEra)
-            ShamsiToMiladi = aa.ToShortDateString()
+            Dim miladi As Date = objShamsi.ToDateTime(ShamsiDate.Substring(0, 4), ShamsiDate.Substring(5, 2), ShamsiDate.Substring(8, 2), 0, 0, 0, 0, System.Globalization.PersianCalendar.PersianEra)
+            ShamsiToMiladi = miladi.ToShortDateString()
 
         Catch ex As Exception
             Return 0
