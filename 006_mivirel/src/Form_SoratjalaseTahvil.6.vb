@@ -104,23 +104,23 @@ Partial Public Class Form_SoratjalaseTahvil
 
             dad.Fill(dst, "kala")
 
-            Dim test As Integer = 0
+            Dim found As Integer = 0
             Dim nrow As Integer
-            Dim bb As Integer = 0
+            Dim tedad As Integer = 0
             For t As Integer = 0 To dst.Tables("kala").Rows.Count - 1
 
                 ' A grid code matches when it equals the two key columns of the item joined and
-                ' trimmed. For example, "12" and "034" match the entry "12034". bb counts the
+                ' trimmed. For example, "12" and "034" match the entry "12034". tedad counts the
                 ' matches.
                 If Trim(Trim(dst.Tables("kala").Rows(t)(0).ToString) & Trim(dst.Tables("kala").Rows(t)(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    test = 1
+                    found = 1
                     nrow = t
-                    bb = bb + 1
+                    tedad = tedad + 1
                 End If
 
             Next
 
-            If test = 0 Then
+            If found = 0 Then
 
                 Me.DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
@@ -137,7 +137,7 @@ Partial Public Class Form_SoratjalaseTahvil
 
                 Return False
 
-            ElseIf bb = 1 Then
+            ElseIf tedad = 1 Then
                 DataGridView1.CurrentRow.Cells(4).Value = Trim(dst.Tables("kala").Rows(nrow)(2).ToString)
                 DataGridView1.CurrentRow.Cells(9).Value = Trim(dst.Tables("kala").Rows(nrow)(3).ToString)
                 ' The two key parts are kept separately in columns 20 and 21.
@@ -195,20 +195,20 @@ Partial Public Class Form_SoratjalaseTahvil
 
             dad.Fill(dst, "kala")
 
-            Dim test As Integer = 0
+            Dim found As Integer = 0
             Dim nrow As Integer
-            Dim bb As Integer = 0
+            Dim tedad As Integer = 0
             For t As Integer = 0 To dst.Tables("kala").Rows.Count - 1
 
                 If Trim(Trim(dst.Tables("kala").Rows(t)(0).ToString) & Trim(dst.Tables("kala").Rows(t)(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    test = 1
+                    found = 1
                     nrow = t
-                    bb = bb + 1
+                    tedad = tedad + 1
                 End If
 
             Next
 
-            If test = 0 Then
+            If found = 0 Then
 
                 Me.DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
@@ -225,7 +225,7 @@ Partial Public Class Form_SoratjalaseTahvil
 
                 Return False
 
-            ElseIf bb = 1 Then
+            ElseIf tedad = 1 Then
                 DataGridView1.CurrentRow.Cells(4).Value = Trim(dst.Tables("kala").Rows(nrow)(2).ToString)
                 DataGridView1.CurrentRow.Cells(9).Value = Trim(dst.Tables("kala").Rows(nrow)(3).ToString)
                 DataGridView1.CurrentRow.Cells(20).Value = Trim(dst.Tables("kala").Rows(nrow)(0).ToString)
