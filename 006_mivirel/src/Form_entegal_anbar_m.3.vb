@@ -234,18 +234,18 @@ Partial Public Class Form_entegal_anbar_m
             da_kala.SelectCommand.CommandType = CommandType.Text
             da_kala.Fill(ds_kala, "kala")
 
-            Dim test, cont As Integer
-            test = 0
+            Dim found, cont As Integer
+            found = 0
             cont = 0
             For c As Integer = 0 To ds_kala.Tables("kala").Rows.Count - 1
                 ' The typed code is compared with the first two item columns joined. With parts
                 ' "12"+"5" and "1"+"25", typing "125" matches both, so cont = 2 and the picker
                 ' opens.
                 If Trim(Trim(ds_kala.Tables("kala").Rows(c).Item(0).ToString) & Trim(ds_kala.Tables("kala").Rows(c).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    test = 1 : s_row = c : cont += 1
+                    found = 1 : s_row = c : cont += 1
                 End If
             Next
-            If test = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
