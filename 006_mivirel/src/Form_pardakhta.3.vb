@@ -313,7 +313,7 @@ Partial Public Class Form_pardakhta
     ''' SELECT * column order.
     ''' </summary>
     Private Function test_code_bank() As Boolean
-        Dim test As Boolean = False
+        Dim valid As Boolean = False
         Dim c As Integer
 
         Dim Da_tedad As New SqlDataAdapter
@@ -325,15 +325,15 @@ Partial Public Class Form_pardakhta
         Da_tedad.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         Da_tedad.Fill(Ds_tedad, "hasab_moein")
         '------------------------------
-        Dim bool As Integer = 0
+        Dim found As Integer = 0
         For i As Integer = 0 To Ds_tedad.Tables("hasab_moein").Rows.Count - 1
             If Trim(Trim(Ds_tedad.Tables("hasab_moein").Rows(i).Item(0).ToString()) & Trim(Ds_tedad.Tables("hasab_moein").Rows(i).Item(1).ToString())) = Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString()) Then
-                bool = 1
+                found = 1
                 ' The last matching row wins; its third column fills column 2.
                 c = i
             End If
         Next
-        If bool = 0 Then
+        If found = 0 Then
             DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
 
             Pmsgbox.ShowMessage(1, "کد حساب موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
@@ -344,15 +344,15 @@ Partial Public Class Form_pardakhta
             DataGridView2.CurrentCell.Selected = True
             DataGridView2.CurrentRow.Cells(1).Value = ""
             DataGridView2.CurrentRow.Cells(2).Value = ""
-            test = False
+            valid = False
         Else
             DataGridView2.CurrentRow.Cells(2).Value = Ds_tedad.Tables("hasab_moein").Rows(c).Item(2)
-            test = True
+            valid = True
 
         End If
         '-------------------------------
         Ds_tedad = Nothing
-        Return test
+        Return valid
     End Function
 
 
