@@ -166,10 +166,10 @@ Public Class Form_Tarife_Daste_Cheke_a
         If e.KeyCode = Keys.F2 Then
             ' F2 keeps the bank, clears the rest and offers the next code. With no bank code it
             ' only clears.
-            Dim a As String = TextBox1.Text
+            Dim code_b As String = TextBox1.Text
             reset()
-            If Val(a) > 0 Then
-                TextBox1.Text = a
+            If Val(code_b) > 0 Then
+                TextBox1.Text = code_b
                 max_code()
                 TextBox4.Focus()
             End If
@@ -271,7 +271,7 @@ Public Class Form_Tarife_Daste_Cheke_a
                     TextBox4.Focus()
                     TextBox4.Select()
                 Else
-                    Dim a As String
+                    Dim code_b As String
                     If Pmsgbox.ShowMessage(1, "آیا اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                         Dim dt1 As New DataTable
 
@@ -314,9 +314,9 @@ Public Class Form_Tarife_Daste_Cheke_a
                         End If
                         ' Keeps the bank code after saving. Setting it again refreshes the grid,
                         ' and max_code then offers the next free code.
-                        a = TextBox1.Text
+                        code_b = TextBox1.Text
                         reset()
-                        TextBox1.Text = a
+                        TextBox1.Text = code_b
                         max_code()
                         TextBox4.Focus()
                     End If
@@ -352,9 +352,9 @@ Public Class Form_Tarife_Daste_Cheke_a
             If Pmsgbox.ShowMessage(1, " آیا می خواهید کد دسته چک " & TextBox3.Text & " حذف شود؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.Yes Then
                 objDbfunctions.FunQry(" delete from dasta_chek where code_d='" & Val(TextBox3.Text) & "' and code_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
                 objDbfunctions.FunQry(" delete from moror_dasta_chek where code_d='" & Val(TextBox3.Text) & "' and code_b='" & Val(TextBox1.Text) & "' and salmali='" & codesalmali & "'", ClsFunction.DataType.DataTable)
-                Dim a As String = TextBox1.Text
+                Dim code_b As String = TextBox1.Text
                 reset()
-                TextBox1.Text = a
+                TextBox1.Text = code_b
                 max_code()
                 TextBox4.Focus()
             End If
@@ -475,10 +475,10 @@ Public Class Form_Tarife_Daste_Cheke_a
             sabt()
         End If
         If e.KeyCode = Keys.F2 Then
-            Dim a As String = TextBox1.Text
+            Dim code_b As String = TextBox1.Text
             reset()
-            If Val(a) > 0 Then
-                TextBox1.Text = a
+            If Val(code_b) > 0 Then
+                TextBox1.Text = code_b
                 max_code()
                 TextBox4.Focus()
             End If
@@ -497,10 +497,10 @@ Public Class Form_Tarife_Daste_Cheke_a
         sabt()
     End Sub
     Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
-        Dim a As String = TextBox1.Text
+        Dim code_b As String = TextBox1.Text
         reset()
-        If Val(a) > 0 Then
-            TextBox1.Text = a
+        If Val(code_b) > 0 Then
+            TextBox1.Text = code_b
             max_code()
             TextBox4.Focus()
         End If
@@ -513,10 +513,10 @@ Public Class Form_Tarife_Daste_Cheke_a
             sabt()
         End If
         If e.KeyCode = Keys.F2 Then
-            Dim a As String = TextBox1.Text
+            Dim code_b As String = TextBox1.Text
             reset()
-            If Val(a) > 0 Then
-                TextBox1.Text = a
+            If Val(code_b) > 0 Then
+                TextBox1.Text = code_b
                 max_code()
                 TextBox4.Focus()
             End If
