@@ -222,49 +222,49 @@ Public Class Form_daftarmoin_a
             ' same shared filter fields with its "before the range" conditions.
             setgird_moin_m()
         End If
-        Dim a1 As String
-        a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Text)
+        Dim noe_atf As String
+        noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Text)
 
-        If a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(0)) Then
+        If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(0)) Then
             s5 = ""
         Else
-            If a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(1)) Then
+            If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(1)) Then
                 s5 = " and noe_atf='خريد'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(2)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(2)) Then
                 s5 = " and noe_atf='بر خريد'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(3)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(3)) Then
                 s5 = " and noe_atf='فروش'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(4)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(4)) Then
                 s5 = " and noe_atf='بر فروش'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(5)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(5)) Then
                 s5 = " and noe_atf='ح.م.د'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(6)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(6)) Then
                 s5 = " and noe_atf='دريافت'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(7)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(7)) Then
                 s5 = " and noe_atf='پرداخت'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(8)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(8)) Then
                 s5 = " and noe_atf='نقد کردن چک'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(9)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(9)) Then
                 s5 = " and noe_atf='در جريان وصول'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(10)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(10)) Then
                 s5 = " and noe_atf='برگشت چک'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(11)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(11)) Then
                 s5 = " and noe_atf='وصول چک'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(12)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(12)) Then
                 s5 = " and noe_atf='وصول چک-خ'"
-            ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(13)) Then
+            ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(13)) Then
                 s5 = " and noe_atf='برگشت چک-خ'"
             End If
         End If
-        Dim a As String
-        a = Trim(Form_dafaterhesbdari_a.ComboBox32.Text)
-        If a = "اسناد موقت" Then
+        Dim vazeat_sanad As String
+        vazeat_sanad = Trim(Form_dafaterhesbdari_a.ComboBox32.Text)
+        If vazeat_sanad = "اسناد موقت" Then
             s = "and sabt='True' and sabt_gati='false'"
-        ElseIf a = "اسناد پيش نويس" Then
+        ElseIf vazeat_sanad = "اسناد پيش نويس" Then
             s = " and sabt='false' and sabt_gati='false'"
-        ElseIf a = "اسناد دايم" Then
+        ElseIf vazeat_sanad = "اسناد دايم" Then
             s = " and sabt='true' and sabt_gati='true'"
-        ElseIf a = "كليه اسناد" Then
+        ElseIf vazeat_sanad = "كليه اسناد" Then
             s = ""
         End If
 
@@ -405,49 +405,49 @@ Public Class Form_daftarmoin_a
         If Form_dafaterhesbdari_a.TextBox11.Text <> "" And Form_dafaterhesbdari_a.TextBox15.Text <> "" Or IsDate(ShamsiToMiladi(Trim(Form_dafaterhesbdari_a.TextBox13.Text))) And IsDate(ShamsiToMiladi(Trim(Form_dafaterhesbdari_a.TextBox14.Text))) Then
             Try
                 Dim i As Integer
-                Dim a1 As String
-                a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Text)
+                Dim noe_atf As String
+                noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Text)
 
-                If a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(0)) Then
+                If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(0)) Then
                     s5 = ""
                 Else
-                    If a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(1)) Then
+                    If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(1)) Then
                         s5 = " and noe_atf='خريد'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(2)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(2)) Then
                         s5 = " and noe_atf='بر خريد'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(3)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(3)) Then
                         s5 = " and noe_atf='فروش'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(4)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(4)) Then
                         s5 = " and noe_atf='بر فروش'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(5)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(5)) Then
                         s5 = " and noe_atf='ح.م.د'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(6)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(6)) Then
                         s5 = " and noe_atf='دريافت'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(7)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(7)) Then
                         s5 = " and noe_atf='پرداخت'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(8)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(8)) Then
                         s5 = " and noe_atf='نقد کردن چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(9)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(9)) Then
                         s5 = " and noe_atf='در جريان وصول'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(10)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(10)) Then
                         s5 = " and noe_atf='برگشت چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(11)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(11)) Then
                         s5 = " and noe_atf='وصول چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(12)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(12)) Then
                         s5 = " and noe_atf='وصول چک-خ'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(13)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox21.Items.Item(13)) Then
                         s5 = " and noe_atf='برگشت چک-خ'"
                     End If
                 End If
-                Dim a As String
-                a = Trim(Form_dafaterhesbdari_a.ComboBox12.Text)
-                If a = "اسناد موقت" Then
+                Dim vazeat_sanad As String
+                vazeat_sanad = Trim(Form_dafaterhesbdari_a.ComboBox12.Text)
+                If vazeat_sanad = "اسناد موقت" Then
                     s = " and sabt='True' and sabt_gati='false'"
-                ElseIf a = "اسناد پيش نويس" Then
+                ElseIf vazeat_sanad = "اسناد پيش نويس" Then
                     s = " and sabt='false' and sabt_gati='false'"
-                ElseIf a = "اسناد دايم" Then
+                ElseIf vazeat_sanad = "اسناد دايم" Then
                     s = " and sabt='true' and sabt_gati='true'"
-                ElseIf a = "كليه اسناد" Then
+                ElseIf vazeat_sanad = "كليه اسناد" Then
                     s = ""
                 End If
 
@@ -531,52 +531,52 @@ Public Class Form_daftarmoin_a
         Try
             bas1 = 0
             bad1 = 0
-            Dim a1 As String
+            Dim noe_atf As String
 
             ' Same precedence as in setgrid_kol_m: both numbers filled, or both dates convert.
             If Form_dafaterhesbdari_a.TextBox51.Text <> "" And Form_dafaterhesbdari_a.TextBox55.Text <> "" Or IsDate(ShamsiToMiladi(Trim(Form_dafaterhesbdari_a.TextBox53.Text))) And IsDate(ShamsiToMiladi(Trim(Form_dafaterhesbdari_a.TextBox54.Text))) Then
 
-                a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Text)
-                If a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(0)) Then
+                noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Text)
+                If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(0)) Then
                     s5 = ""
                 Else
-                    If a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(1)) Then
+                    If noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(1)) Then
                         s5 = " and noe_atf='خريد'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(2)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(2)) Then
                         s5 = " and noe_atf='بر خريد'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(3)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(3)) Then
                         s5 = " and noe_atf='فروش'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(4)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(4)) Then
                         s5 = " and noe_atf='بر فروش'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(5)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(5)) Then
                         s5 = " and noe_atf='ح.م.د'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(6)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(6)) Then
                         s5 = " and noe_atf='دريافت'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(7)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(7)) Then
                         s5 = " and noe_atf='پرداخت'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(8)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(8)) Then
                         s5 = " and noe_atf='نقد کردن چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(9)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(9)) Then
                         s5 = " and noe_atf='در جريان وصول'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(10)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(10)) Then
                         s5 = " and noe_atf='برگشت چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(11)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(11)) Then
                         s5 = " and noe_atf='وصول چک'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(12)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(12)) Then
                         s5 = " and noe_atf='وصول چک-خ'"
-                    ElseIf a1 = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(13)) Then
+                    ElseIf noe_atf = Trim(Form_dafaterhesbdari_a.ComboBox31.Items.Item(13)) Then
                         s5 = " and noe_atf='برگشت چک-خ'"
                     End If
                 End If
-                Dim a11 As String
-                a11 = Trim(Form_dafaterhesbdari_a.ComboBox32.Text)
-                If a11 = "اسناد موقت" Then
+                Dim vazeat_sanad As String
+                vazeat_sanad = Trim(Form_dafaterhesbdari_a.ComboBox32.Text)
+                If vazeat_sanad = "اسناد موقت" Then
                     s = "and sabt='True' and sabt_gati='false'"
-                ElseIf a11 = "اسناد پيش نويس" Then
+                ElseIf vazeat_sanad = "اسناد پيش نويس" Then
                     s = " and sabt='false' and sabt_gati='false'"
-                ElseIf a11 = "اسناد دايم" Then
+                ElseIf vazeat_sanad = "اسناد دايم" Then
                     s = " and sabt='true' and sabt_gati='true'"
-                ElseIf a11 = "كليه اسناد" Then
+                ElseIf vazeat_sanad = "كليه اسناد" Then
                     s = ""
                 End If
 
