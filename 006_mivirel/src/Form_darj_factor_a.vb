@@ -156,20 +156,20 @@ Public Class Form_darj_factor_a
                         dataad.SelectCommand.Parameters.AddWithValue("@code", CStr(Val(TextBox1.Text)))
 
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem1" Then
-                            Dim ss As Integer
+                            Dim max_code As Integer
 
                             Try
                                 ' Any failure while reading the highest number counts as 0, so the
                                 ' range check below then passes.
-                                ss = Val(objDbfunctions.FunQry("select max(code_f) from factor_kharid1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
+                                max_code = Val(objDbfunctions.FunQry("select max(code_f) from factor_kharid1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
 
                             Catch ex As Exception
-                                ss = 0
+                                max_code = 0
                             End Try
                             ' Numbers are limited to six digits, the same as the field length.
                             ' Example: highest 999998 with a count of 3 gives 1000001 and stops
                             ' here before anything is changed.
-                            If ss + Val(TextBox3.Text) > 999999 Then
+                            If max_code + Val(TextBox3.Text) > 999999 Then
                                 Pmsgbox.ShowMessage(1, "شماره فاکتور از شش رقم بیشتر می شود", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, vbOKOnly)
                                 ' Leaving the Select here also skips the success message and keeps
                                 ' the form open.
@@ -241,18 +241,18 @@ Public Class Form_darj_factor_a
                             Form_moro_anbarmval.TextBox5.Text = 1
                         End If
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem2" Then
-                            Dim ss As Integer
+                            Dim max_code As Integer
                             Try
 
-                                ss = Val(objDbfunctions.FunQry("select max(code_f_b) from factor_b_kharid1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
+                                max_code = Val(objDbfunctions.FunQry("select max(code_f_b) from factor_b_kharid1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
 
                             Catch ex As Exception
 
-                                ss = 0
+                                max_code = 0
 
                             End Try
 
-                            If ss + Val(TextBox3.Text) > 999999 Then
+                            If max_code + Val(TextBox3.Text) > 999999 Then
                                 Pmsgbox.ShowMessage(1, "شماره فاکتور از شش رقم بیشتر می شود", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, vbOKOnly)
 
                                 Exit Select
@@ -299,18 +299,18 @@ Public Class Form_darj_factor_a
                             End If
                         End If
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem3" Then
-                            Dim ss As Integer
+                            Dim max_code As Integer
                             Try
 
-                                ss = Val(objDbfunctions.FunQry("select max(code_f_f) from factor_forosh1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
+                                max_code = Val(objDbfunctions.FunQry("select max(code_f_f) from factor_forosh1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
 
                             Catch ex As Exception
 
-                                ss = 0
+                                max_code = 0
 
                             End Try
 
-                            If ss + Val(TextBox3.Text) > 999999 Then
+                            If max_code + Val(TextBox3.Text) > 999999 Then
                                 Pmsgbox.ShowMessage(1, "شماره فاکتور از شش رقم بیشتر می شود", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, vbOKOnly)
 
                                 Exit Select
@@ -364,18 +364,18 @@ Public Class Form_darj_factor_a
                             End If
                         End If
                         If Form_moro_anbarmval.TabControl1.SelectedTab.Name = "TabItem4" Then
-                            Dim ss As Integer
+                            Dim max_code As Integer
                             Try
 
-                                ss = Val(objDbfunctions.FunQry("select max(code_f_b_f) from factor_b_forosh1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
+                                max_code = Val(objDbfunctions.FunQry("select max(code_f_b_f) from factor_b_forosh1 where salmali=" & codesalmali & "", ClsFunction.DataType.Int16).ToString)
 
                             Catch ex As Exception
 
-                                ss = 0
+                                max_code = 0
 
                             End Try
 
-                            If ss + Val(TextBox3.Text) > 999999 Then
+                            If max_code + Val(TextBox3.Text) > 999999 Then
                                 Pmsgbox.ShowMessage(1, "شماره فاکتور از شش رقم بیشتر می شود", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, vbOKOnly)
 
                                 Exit Select
