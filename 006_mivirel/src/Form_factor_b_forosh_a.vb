@@ -427,8 +427,8 @@ Partial Public Class Form_factor_b_forosh_a
 
             adapter.SelectCommand.CommandType = CommandType.Text
             adapter.Fill(ds, "kala")
-            Dim t As Integer = 0
-            Dim tt As Integer
+            Dim found As Integer = 0
+            Dim satr As Integer
             Dim tread As Integer = 0
             For x As Integer = 0 To ds.Tables("kala").Rows.Count - 1
 
@@ -437,15 +437,15 @@ Partial Public Class Form_factor_b_forosh_a
                 ' tread counts every match instead of stopping at the first.
                 If Trim(Trim(ds.Tables("kala").Rows(x).Item(0).ToString) + Trim(ds.Tables("kala").Rows(x).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) Then
 
-                    t = 1
-                    tt = x
+                    found = 1
+                    satr = x
                     tread += 1
                 End If
 
             Next
             ' No match resets the code and the cells filled from kala. j and k are set before the
             ' message so that KeyUp moves the cursor back to this cell.
-            If t = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -459,10 +459,10 @@ Partial Public Class Form_factor_b_forosh_a
                 test_code_kala = False
             ElseIf tread = 1 Then
 
-                DataGridView1.CurrentRow.Cells(3).Value = Trim(ds.Tables("kala").Rows(tt).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(6).Value = Trim(ds.Tables("kala").Rows(tt).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(tt).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(tt).Item(1).ToString)
+                DataGridView1.CurrentRow.Cells(3).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(6).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(11).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
 
                 test_code_kala = True
             ElseIf DataGridView1.CurrentCell.ColumnIndex = 2 Then
