@@ -16,29 +16,29 @@ Partial Public Class Form_factor_b_kharid_A
             da1.SelectCommand.CommandType = CommandType.Text
             da1.Fill(ds1, "kala")
 
-            Dim jj As Integer = 0
-            Dim ss As Integer = 0
-            Dim tt As Integer = 0
+            Dim found As Integer = 0
+            Dim satr As Integer = 0
+            Dim tedad As Integer = 0
 
             For ii As Integer = 0 To ds1.Tables("kala").Rows.Count - 1
                 ' An item matches when its first two columns, trimmed and joined, equal the code
-                ' typed in cell 2. For example, columns "12" and "05" match "1205". jj marks a hit
-                ' and tt counts the hits.
+                ' typed in cell 2. For example, columns "12" and "05" match "1205". found marks a hit
+                ' and tedad counts the hits.
                 If Trim(Trim(ds1.Tables("kala").Rows(ii).Item(0).ToString) + Trim(ds1.Tables("kala").Rows(ii).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(2).Value.ToString) Then
-                    jj = 1
-                    ss = ii
-                    tt = tt + 1
+                    found = 1
+                    satr = ii
+                    tedad = tedad + 1
                 End If
             Next
             ' When no item matches, the row's item code and price cells are reset to 0 and its
             ' name cells are blanked.
-            If jj = 0 Then
+            If found = 0 Then
                 DataGridView1.CurrentRow.Cells(2).Value = 0
                 DataGridView1.CurrentRow.Cells(6).Value = ""
                 DataGridView1.CurrentRow.Cells(3).Value = ""
                 DataGridView1.CurrentRow.Cells(10).Value = 0
                 DataGridView1.CurrentRow.Cells(11).Value = 0
-            ElseIf tt = 1 Then
+            ElseIf tedad = 1 Then
             Else
             End If
             ds1 = Nothing
