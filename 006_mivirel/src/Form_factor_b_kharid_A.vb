@@ -251,17 +251,17 @@ Partial Public Class Form_factor_b_kharid_A
         adapter.SelectCommand.CommandText = "SELECT max(code_f_b) as [max] FROM  factor_b_kharid1  where salmali=@salmali"
         adapter.SelectCommand.CommandType = CommandType.Text
         adapter.Fill(dataset, "factor_b_kharid1")
-        Dim x As Integer
+        Dim code_f_b As Integer
         If Not IsDBNull(dataset.Tables("factor_b_kharid1").Rows(0).Item(0)) Then
             ' The next number is the largest code_f_b for this salmali plus 1. MAX over no rows
             ' returns NULL, so the first invoice gets 1.
-            x = CInt(CStr(dataset.Tables("factor_b_kharid1").Rows(0).Item(0) + 1))
+            code_f_b = CInt(CStr(dataset.Tables("factor_b_kharid1").Rows(0).Item(0) + 1))
 
         Else
-            x = 1
+            code_f_b = 1
         End If
         dataset = Nothing
-        Return x
+        Return code_f_b
     End Function
 
     Private Sub ne()
