@@ -101,9 +101,9 @@ Partial Public Class Form_factor_forosh_a
         If Trim(TextBox1.Text) <> "" And DataGridView1.Rows.Count > 0 Then
             If Val(TextBox9.Text) = 0 Then
                 If DataGridView1.Rows.Count > 0 Then
-                    Dim a As Integer = DataGridView1.Rows.Count
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
                     Dim k As Integer = DataGridView1.CurrentRow.Cells(0).Value
-                    For i = a To k Step -1
+                    For i = radif_akhar To k Step -1
                         Dim cmd As New SqlClient.SqlCommand
                         cmd.Connection = Form_voroda.con
                         cmd.CommandText = " update factor_forosh2 set r=@r " & _
@@ -185,9 +185,9 @@ Partial Public Class Form_factor_forosh_a
 
                     Dim da1 As New SqlClient.SqlDataAdapter
                     Dim ds1 As New DataSet
-                    Dim a As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
-                    Dim b As Integer = DataGridView1.Rows.Count
-                    For i = a To b
+                    Dim radif_aval As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                    For i = radif_aval To radif_akhar
                         Dim cmd1 As SqlClient.SqlCommand
                         cmd1 = New SqlClient.SqlCommand
                         cmd1.Connection = Form_voroda.con
