@@ -208,14 +208,11 @@ Partial Public Class Form_factor_forosh_a
             Pmsgbox.ShowMessage(1, " فاکتور شماره " & TextBox1.Text & " توسط کاربر دیگری باز شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         ElseIf TextBox1.Text <> "" Then
-            Dim a As Integer
             ' An empty TextBox9 means the invoice is not yet posted. Any other value blocks
             ' deletion.
             If TextBox9.Text = "" Then
-                a = shariyed()
-
-                ' Deletion goes ahead only when shariyed found no linked row (a = 1).
-                If a = 1 Then
+                ' Deletion goes ahead only when shariyed found no linked row (it returns 1).
+                If shariyed() = 1 Then
                     Dim da3 As New SqlDataAdapter
                     Dim ds3 As New DataSet
                     da3.SelectCommand = New SqlCommand
