@@ -130,11 +130,11 @@ Public Class Form_gozaresh_control_factora
             ' An aggregate query always returns one row. With no slips in range the max is NULL,
             ' its text is empty, Val gives 0, and the scan does not run.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            Dim ff As Integer = first_code(ds)
+            Dim mins As Integer = first_code(ds)
             ' Counts from there up to the highest slip number found. Example: codes 1, 2, 4, 7 give
             ' max 7. Numbers 1 and 2 match and move the cursor, 3 is listed, 4 matches, 5 and 6
             ' are listed, and 7 matches.
-            For rez As Integer = ff To maxs
+            For rez As Integer = mins To maxs
 
                 ' The cursor only advances on a match, so every number below the current code is
                 ' reported until the code itself is reached.
@@ -311,9 +311,9 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' As in data_show1, a NULL max (nothing in range) becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            Dim ff As Integer = first_code(ds)
+            Dim mins As Integer = first_code(ds)
             ' Same single-cursor scan, which relies on the code_h list staying ordered ascending.
-            For rez As Integer = ff To maxs
+            For rez As Integer = mins To maxs
 
                 If rez = Val(ds.Tables("anbar2").Rows(forosh).Item(0).ToString) Then
                     forosh = forosh + 1
@@ -473,8 +473,8 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            Dim ff As Integer = first_code(ds)
-            For rez As Integer = ff To maxs
+            Dim mins As Integer = first_code(ds)
+            For rez As Integer = mins To maxs
 
                 If rez = Val(ds.Tables("anbar2").Rows(forosh).Item(0).ToString) Then
                     forosh = forosh + 1
@@ -636,9 +636,9 @@ Public Class Form_gozaresh_control_factora
             Dim maxs As Integer
             ' A NULL max becomes 0 and the scan is skipped.
             maxs = Val(ds.Tables("anbar1").Rows(0).Item(0).ToString)
-            Dim ff As Integer = first_code(ds)
+            Dim mins As Integer = first_code(ds)
             ' Single-cursor scan, which relies on the code_h list being sorted ascending.
-            For rez As Integer = ff To maxs
+            For rez As Integer = mins To maxs
 
                 If rez = Val(ds.Tables("anbar2").Rows(forosh).Item(0).ToString) Then
                     forosh = forosh + 1
