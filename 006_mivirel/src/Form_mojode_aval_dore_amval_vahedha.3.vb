@@ -81,13 +81,13 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
 
                     ' This relies on the grid's column 0 holding the row number r, with r running
                     ' 1..Rows.Count in grid order.
-                    Dim a As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
+                    Dim radif_aval As Integer = DataGridView1.CurrentRow.Cells(0).Value + 1
                     ' Renumbering must run in ascending order. With rows r=1..5 and r=3 deleted, 4
                     ' becomes 3 and then 5 becomes 4. Going downward, 5 would become 4 while the
                     ' old 4 still exists, and the next update would then move both rows. The bound
                     ' is Rows.Count because the grid still holds the deleted row until db_show
                     ' reloads it.
-                    For i = a To DataGridView1.Rows.Count
+                    For i = radif_aval To DataGridView1.Rows.Count
                         cm = New SqlCommand
                         cm.Connection = Form_voroda.con
                         ' shartsalmalideh is pasted directly in front of "code=". It must
