@@ -392,20 +392,20 @@ Partial Public Class Form_mojode_aval_dorea_r1
 
                 cmd2.ExecuteNonQuery()
             End If
-            Dim x1 As New mojode_a_d
+            Dim objreport As New mojode_a_d
 
 
-            rep_set.seting(x1, "", "", "", "")
+            rep_set.seting(objreport, "", "", "", "")
 
-            x1.SetParameterValue("TadadAshar", TadadAshar)
-            x1.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
+            objreport.SetParameterValue("TadadAshar", TadadAshar)
+            objreport.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
             ''cristal''''''''''
             If TextBox1.Text <> "" Then
                 ' The record filter is set only when a code is entered. With no code, the report
                 ' runs without it.
-                x1.RecordSelectionFormula = "{mojode_aval_dore.salmali}=" & codesalmali & " and {mojode_aval_dore.code}=" & TextBox1.Text
+                objreport.RecordSelectionFormula = "{mojode_aval_dore.salmali}=" & codesalmali & " and {mojode_aval_dore.code}=" & TextBox1.Text
             End If
-            Form_gozaresh.CrystalReportViewer1.ReportSource = x1
+            Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
             Form_gozaresh.ShowDialog()
         End If
 
