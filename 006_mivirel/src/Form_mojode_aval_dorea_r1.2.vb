@@ -132,7 +132,6 @@ Partial Public Class Form_mojode_aval_dorea_r1
                         c4.Parameters.AddWithValue("@code", Me.TextBox1.Text)
                         c4.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                         c4.ExecuteNonQuery()
-                        Dim ggg As New DataSet
                         ' The grid is reloaded only after the loop, so CurrentRow and Rows.Count
                         ' still include the deleted row here.
                         Dim current As Integer = Me.DataGridView1.CurrentRow.Cells(0).Value + 1
