@@ -57,43 +57,43 @@ Partial Public Class Form_gozaresh_Anbardaria
         ' The first combo item opens the summary report. Any other choice opens the detailed one.
         If Trim(ComboBox5.Text) = Trim(ComboBox5.Items(0)) Then
 
-            Dim a2 As New Entegale_kala_kh
-            rep_set.seting(a2, "", "", "", "")
-            a2.SetParameterValue("a_as", Trim(TextBox28.Text))
-            a2.SetParameterValue("a_ta", Trim(TextBox26.Text))
-            a2.SetParameterValue("d_as", Trim(TextBox24.Text))
-            a2.SetParameterValue("d_ta", Trim(TextBox23.Text))
-            a2.SetParameterValue("anbar_a", Trim(TextBox21.Text))
-            a2.SetParameterValue("anbar_ta", Trim(TextBox19.Text))
-            a2.SetParameterValue("anbar_a2", Trim(TextBox17.Text))
-            a2.SetParameterValue("anbar_ta2", Trim(TextBox5.Text))
+            Dim objreport As New Entegale_kala_kh
+            rep_set.seting(objreport, "", "", "", "")
+            objreport.SetParameterValue("a_as", Trim(TextBox28.Text))
+            objreport.SetParameterValue("a_ta", Trim(TextBox26.Text))
+            objreport.SetParameterValue("d_as", Trim(TextBox24.Text))
+            objreport.SetParameterValue("d_ta", Trim(TextBox23.Text))
+            objreport.SetParameterValue("anbar_a", Trim(TextBox21.Text))
+            objreport.SetParameterValue("anbar_ta", Trim(TextBox19.Text))
+            objreport.SetParameterValue("anbar_a2", Trim(TextBox17.Text))
+            objreport.SetParameterValue("anbar_ta2", Trim(TextBox5.Text))
             ' Each optional clause starts with " and", so any mix appends to the fiscal-year
             ' condition.
-            a2.RecordSelectionFormula = "{entegal_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5
+            objreport.RecordSelectionFormula = "{entegal_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5
 
-            Form_gozaresh.CrystalReportViewer1.ReportSource = a2
+            Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            a2.Close()
-            a2.Dispose()
+            objreport.Close()
+            objreport.Dispose()
         Else
-            Dim a2 As New Entegale_kala_tafz
-            rep_set.seting(a2, "", "", "", "")
-            a2.SetParameterValue("a_as", Trim(TextBox28.Text))
-            a2.SetParameterValue("a_ta", Trim(TextBox26.Text))
-            a2.SetParameterValue("d_as", Trim(TextBox24.Text))
-            a2.SetParameterValue("d_ta", Trim(TextBox23.Text))
-            a2.SetParameterValue("anbar_a", Trim(TextBox21.Text))
-            a2.SetParameterValue("anbar_ta", Trim(TextBox19.Text))
-            a2.SetParameterValue("anbar_a2", Trim(TextBox17.Text))
-            a2.SetParameterValue("anbar_ta2", Trim(TextBox5.Text))
-            a2.RecordSelectionFormula = "{entegal_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5
+            Dim objreport As New Entegale_kala_tafz
+            rep_set.seting(objreport, "", "", "", "")
+            objreport.SetParameterValue("a_as", Trim(TextBox28.Text))
+            objreport.SetParameterValue("a_ta", Trim(TextBox26.Text))
+            objreport.SetParameterValue("d_as", Trim(TextBox24.Text))
+            objreport.SetParameterValue("d_ta", Trim(TextBox23.Text))
+            objreport.SetParameterValue("anbar_a", Trim(TextBox21.Text))
+            objreport.SetParameterValue("anbar_ta", Trim(TextBox19.Text))
+            objreport.SetParameterValue("anbar_a2", Trim(TextBox17.Text))
+            objreport.SetParameterValue("anbar_ta2", Trim(TextBox5.Text))
+            objreport.RecordSelectionFormula = "{entegal_anbar.salmali}=" & codesalmali & "" & s1 & s2 & s3 & s4 & s5
 
-            Form_gozaresh.CrystalReportViewer1.ReportSource = a2
+            Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            a2.Close()
-            a2.Dispose()
+            objreport.Close()
+            objreport.Dispose()
         End If
     End Sub
 
