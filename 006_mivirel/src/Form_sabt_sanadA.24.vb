@@ -13,39 +13,39 @@ Partial Public Class Form_sabt_sanada
         ' blank text returns 0, so an empty TextBox9 still allows posting.
         If My.Forms.Form_factor_kharid_a.Visible = True And Val(My.Forms.Form_factor_kharid_a.TextBox9.Text) = 0 Then
             ne1()
-            Dim a As String = My.Forms.Form_factor_kharid_a.TextBox1.Text
+            Dim code_f As String = My.Forms.Form_factor_kharid_a.TextBox1.Text
             ' Clearing first makes the reassignment a real change, so TextChanged fires. Setting
             ' the same text alone would not raise it.
             My.Forms.Form_factor_kharid_a.TextBox1.Clear()
-            My.Forms.Form_factor_kharid_a.TextBox1.Text = a
+            My.Forms.Form_factor_kharid_a.TextBox1.Text = code_f
         End If
 
         If My.Forms.Form_factor_b_kharid_A.Visible = True And Val(My.Forms.Form_factor_b_kharid_A.TextBox9.Text) = 0 Then
             ne2()
-            Dim b As String = My.Forms.Form_factor_b_kharid_A.TextBox1.Text
+            Dim code_f_b As String = My.Forms.Form_factor_b_kharid_A.TextBox1.Text
             My.Forms.Form_factor_b_kharid_A.TextBox1.Clear()
-            My.Forms.Form_factor_b_kharid_A.TextBox1.Text = b
+            My.Forms.Form_factor_b_kharid_A.TextBox1.Text = code_f_b
         End If
 
         If My.Forms.Form_factor_forosh_a.Visible = True And Val(My.Forms.Form_factor_forosh_a.TextBox9.Text) = 0 Then
             ne3()
-            Dim d As String = My.Forms.Form_factor_forosh_a.TextBox1.Text
+            Dim code_f_f As String = My.Forms.Form_factor_forosh_a.TextBox1.Text
             My.Forms.Form_factor_forosh_a.TextBox1.Clear()
-            My.Forms.Form_factor_forosh_a.TextBox1.Text = d
+            My.Forms.Form_factor_forosh_a.TextBox1.Text = code_f_f
         End If
 
         If My.Forms.Form_factor_b_forosh_a.Visible = True And Val(My.Forms.Form_factor_b_forosh_a.TextBox9.Text) = 0 Then
             ne4()
-            Dim e As String = My.Forms.Form_factor_b_forosh_a.TextBox1.Text
+            Dim code_f_b_f As String = My.Forms.Form_factor_b_forosh_a.TextBox1.Text
             My.Forms.Form_factor_b_forosh_a.TextBox1.Clear()
-            My.Forms.Form_factor_b_forosh_a.TextBox1.Text = e
+            My.Forms.Form_factor_b_forosh_a.TextBox1.Text = code_f_b_f
         End If
 
         If My.Forms.Form_havala_masraf_dakhalia.Visible = True Then
             ne5()
-            Dim f As String = My.Forms.Form_havala_masraf_dakhalia.TextBox1.Text
+            Dim code_h As String = My.Forms.Form_havala_masraf_dakhalia.TextBox1.Text
             My.Forms.Form_havala_masraf_dakhalia.TextBox1.Clear()
-            My.Forms.Form_havala_masraf_dakhalia.TextBox1.Text = f
+            My.Forms.Form_havala_masraf_dakhalia.TextBox1.Text = code_h
         End If
 
 
