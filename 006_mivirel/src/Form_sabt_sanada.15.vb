@@ -7,14 +7,14 @@ Partial Public Class Form_sabt_sanada
     ''' be open, because no call here opens it.
     ''' </summary>
     Private Sub ne7()
-        Dim a As New SqlClient.SqlDataAdapter
+        Dim da As New SqlClient.SqlDataAdapter
         Dim dt As New DataSet
-        a.SelectCommand = New SqlClient.SqlCommand
-        a.SelectCommand.Connection = Form_voroda.con
-        a.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
-        a.SelectCommand.CommandText = "SELECT max(date)  FROM  sanad1  where  salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "sanad")
+        da.SelectCommand = New SqlClient.SqlCommand
+        da.SelectCommand.Connection = Form_voroda.con
+        da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
+        da.SelectCommand.CommandText = "SELECT max(date)  FROM  sanad1  where  salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "sanad")
         ' This is a string comparison, so it orders dates only when both sides use the same
         ' fixed-width, year-first text form. When the year has no voucher yet, MAX gives DBNull,
         ' ToString gives "", and any non-empty date passes.
@@ -27,9 +27,9 @@ Partial Public Class Form_sabt_sanada
 
         ' The @salmali parameter added for the date query is reused here and in every later
         ' adapter query.
-        a.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "sanad11")
+        da.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "sanad11")
         ' MAX always returns one row. With no vouchers its value is DBNull, Val("") is 0, and the
         ' first number becomes 1. With a maximum of 41, the next is 42.
         If dt.Tables("sanad11").Rows.Count > 0 Then
@@ -39,7 +39,7 @@ Partial Public Class Form_sabt_sanada
         End If
 
         Dim tr As SqlClient.SqlTransaction = Form_voroda.con.BeginTransaction()
-        a.SelectCommand.Transaction = tr
+        da.SelectCommand.Transaction = tr
         Try
         Dim tt3 As New SqlClient.SqlCommand
         tt3.Connection = Form_voroda.con
@@ -56,30 +56,30 @@ Partial Public Class Form_sabt_sanada
 
         ' Only column 3 of the first row is read below. It chooses summary posting (True) or
         ' per-cheque posting.
-        a.SelectCommand.CommandText = "SELECT * FROM sabt_asnad "
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "sabt_asnad")
+        da.SelectCommand.CommandText = "SELECT * FROM sabt_asnad "
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "sabt_asnad")
 
         ' Holds the sub-account paired with account 301. Every 301 line uses Rows(0), so a
         ' matching pish_farz row must exist for the year or indexing throws.
-        a.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where code1=" & 301 & "  and   salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "pish_farz1")
+        da.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where code1=" & 301 & "  and   salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "pish_farz1")
         ' Holds the sub-account used for account 104 lines, under the same rule that Rows(0) must
         ' exist.
-        a.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where r=2  and   salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "pish_farz5")
+        da.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where r=2  and   salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "pish_farz5")
 
         ' @code_p is added only now because the two cheque queries below are the first to use it.
         ' The parameters already on the command stay in place.
-        a.SelectCommand.Parameters.AddWithValue("@code_p", Form_pardakhta.TextBox1.Text)
-        a.SelectCommand.CommandText = "SELECT mab_chek FROM pardakht2 where code_p=@code_p and  salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "pardakht2")
-        a.SelectCommand.CommandText = "SELECT mab_chek FROM pardakht3 where code_p=@code_p and  salmali=@salmali"
-        a.SelectCommand.CommandType = CommandType.Text
-        a.Fill(dt, "pardakht3")
+        da.SelectCommand.Parameters.AddWithValue("@code_p", Form_pardakhta.TextBox1.Text)
+        da.SelectCommand.CommandText = "SELECT mab_chek FROM pardakht2 where code_p=@code_p and  salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "pardakht2")
+        da.SelectCommand.CommandText = "SELECT mab_chek FROM pardakht3 where code_p=@code_p and  salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(dt, "pardakht3")
 
 
         ' Summary mode writes one debit of the TextBox4 total. It then writes a credit for each
