@@ -421,20 +421,20 @@ Partial Public Class Form_sanada
         End If
 
 
-        Dim a As New sanad
+        Dim objreport As New sanad
 
-        rep_set.seting(a, "", "", "", "")
+        rep_set.seting(objreport, "", "", "", "")
         If TextBox1.Text <> "" Then
-            a.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & TextBox1.Text
+            objreport.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & TextBox1.Text
 
         End If
 
-        Form_gozaresh.CrystalReportViewer1.ReportSource = a
+        Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
 
         Form_gozaresh.ShowDialog()
         Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-        a.Close()
-        a.Dispose()
+        objreport.Close()
+        objreport.Dispose()
     End Sub
 
     ''' <summary>
@@ -442,15 +442,15 @@ Partial Public Class Form_sanada
     ''' </summary>
     Public Sub print2()
 
-        Dim a As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        a.Load(Form_voroda.directory & "\" & "report" & "\" & "sanad.rpt")
-        rep_set.seting(a, "", "", "", "")
+        Dim objreport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        objreport.Load(Form_voroda.directory & "\" & "report" & "\" & "sanad.rpt")
+        rep_set.seting(objreport, "", "", "", "")
 
 
         If CheckBox2.Checked = False Then
             Pmsgbox.ShowMessage(1, "سند شماره " + TextBox1.Text + " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-            a.Close()
-            a.Dispose()
+            objreport.Close()
+            objreport.Dispose()
             Exit Sub
         End If
 
@@ -495,15 +495,15 @@ Partial Public Class Form_sanada
         If TextBox1.Text <> "" Then
             ' Limits the report to this salmali and voucher; with an empty voucher number no
             ' filter is set.
-            a.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & TextBox1.Text
+            objreport.RecordSelectionFormula = "{sanad_1.salmali}=" & codesalmali & " and {sanad_1.code_s}=" & TextBox1.Text
         End If
 
-        Form_gozaresh.CrystalReportViewer1.ReportSource = a
+        Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
 
         Form_gozaresh.ShowDialog()
         Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-        a.Close()
-        a.Dispose()
+        objreport.Close()
+        objreport.Dispose()
     End Sub
 
     ''' <summary>
