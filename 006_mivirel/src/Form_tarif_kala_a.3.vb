@@ -7,7 +7,7 @@ Imports mivirel.modpublic
 Partial Public Class Form_tarif_kala_a
     Inherits System.Windows.Forms.Form
 
-    Dim pp As Integer
+    Dim load_row As Integer
     Private Sub del2()
         If TextBox5.Text <> "" And TextBox7.Text <> "" Then
             Dim da As SqlDataAdapter = New SqlDataAdapter
@@ -125,8 +125,8 @@ Partial Public Class Form_tarif_kala_a
                         cmd.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
                         cmd.CommandType = CommandType.Text
                         cmd.ExecuteNonQuery()
-                        ' pp is reset before db_show and ne2 run after a successful delete.
-                        pp = 0
+                        ' load_row is reset before db_show and ne2 run after a successful delete.
+                        load_row = 0
                         Call db_show()
                         Call ne2()
                     End If

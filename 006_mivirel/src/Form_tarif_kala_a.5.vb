@@ -437,7 +437,7 @@ Partial Public Class Form_tarif_kala_a
             Me.ActiveControl = TextBox17
         End If
         If e.KeyCode = Keys.Enter Then
-            pp = 1
+            load_row = 1
 
             enter1()
             Me.ActiveControl = DataGridView2
@@ -451,7 +451,7 @@ Partial Public Class Form_tarif_kala_a
             Me.ActiveControl = TextBox18
         End If
         If e.KeyCode = Keys.Enter Then
-            pp = 1
+            load_row = 1
 
             enter1()
             Me.ActiveControl = DataGridView2

@@ -256,7 +256,7 @@ Partial Public Class Form_tarif_kala_a
         ' The first tab is selected before loading so that the tab check further down sends focus
         ' to TextBox1.
         TabControl1.SelectedTab = TabItem1
-        pp = 0
+        load_row = 0
         db1_show()
 
         db2_show()

@@ -303,14 +303,14 @@ Partial Public Class Form_tarif_kala_a
     End Sub
     ''' <summary>
     ''' Copies the group and item codes of the clicked grid row into TextBox5 and TextBox7. It runs
-    ''' only while pp = 1. Any failure, such as no matching kala row, is caught and leaves the boxes
+    ''' only while load_row = 1. Any failure, such as no matching kala row, is caught and leaves the boxes
     ''' as they were.
     ''' </summary>
     Private Sub enter1()
 
         Try
 
-            If pp = 1 Then
+            If load_row = 1 Then
 
 
                 Dim da As New SqlDataAdapter
@@ -338,7 +338,7 @@ Partial Public Class Form_tarif_kala_a
 
                 ds = Nothing
 
-                pp = 1
+                load_row = 1
             End If
 
         Catch ex As Exception
@@ -350,13 +350,13 @@ Partial Public Class Form_tarif_kala_a
     End Sub
 
     Private Sub Form7_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Resetting pp stops enter1 from loading a row until the grid is clicked again.
-        pp = 0
+        ' Resetting load_row stops enter1 from loading a row until the grid is clicked again.
+        load_row = 0
         Dim f6 = ""
     End Sub
 
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
-        pp = 1
+        load_row = 1
         enter1()
     End Sub
 
