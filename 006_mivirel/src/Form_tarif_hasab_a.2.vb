@@ -241,8 +241,8 @@ Partial Public Class Form_tarif_hasab_a
     End Sub
 
     Private Sub Form8_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' pp is reset so the next opening of the form starts from zero.
-        pp = 0
+        ' load_row is reset so the next opening of the form starts from zero.
+        load_row = 0
     End Sub
 
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick

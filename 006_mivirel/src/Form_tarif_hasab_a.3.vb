@@ -289,7 +289,7 @@ Partial Public Class Form_tarif_hasab_a
 
     End Sub
     Private Sub DataGridView2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellEnter
-        If pp <> 0 Then
+        If load_row <> 0 Then
         End If
 
 
@@ -480,7 +480,7 @@ Partial Public Class Form_tarif_hasab_a
         ' Enter loads the current grid row into the edit fields and moves focus into
         ' DataGridView2.
         If e.KeyCode = Keys.Enter Then
-            pp = 1
+            load_row = 1
 
             cell_enter()
 
@@ -497,7 +497,7 @@ Partial Public Class Form_tarif_hasab_a
             Me.ActiveControl = TextBox18
         End If
         If e.KeyCode = Keys.Enter Then
-            pp = 1
+            load_row = 1
 
             cell_enter()
 
@@ -557,7 +557,7 @@ Partial Public Class Form_tarif_hasab_a
     End Sub
 
     Private Sub TabControl1_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
-        pp = 0
+        load_row = 0
         ' The tab Name is compared with the exact padded caption text, spaces included. Any other
         ' value, including a change in spacing, falls to ne2.
         If TabControl1.SelectedTab.Name = "         حساب کل            " Then

@@ -8,7 +8,7 @@ Partial Public Class Form_tarif_hasab_a
     Inherits System.Windows.Forms.Form
 
     Dim con As SqlConnection
-    Dim pp As Integer
+    Dim load_row As Integer
 
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
@@ -231,7 +231,7 @@ Partial Public Class Form_tarif_hasab_a
     Private Sub TabControl1_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
         ' Resetting the form runs ne1 and ne2 before TextBox14 is cleared, so ne2 still sees the
         ' previous main-account code.
-        pp = 0
+        load_row = 0
         Call ne1()
         Call ne2()
         TextBox14.Clear()
@@ -465,7 +465,7 @@ Partial Public Class Form_tarif_hasab_a
 
     ' Opens on the general accounts, their list loaded and the card empty.
     Private Sub Form_tarif_hasab_a_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        pp = 0
+        load_row = 0
         ne1()
     End Sub
 End Class
