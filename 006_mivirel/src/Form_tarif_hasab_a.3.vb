@@ -10,15 +10,15 @@ Partial Public Class Form_tarif_hasab_a
 
 #Region "prints"
     Private Sub print_a()
-        Dim x As New hasabkol
+        Dim objreport As New hasabkol
 
 
-        rep_set.seting(x, "", "", "", "")
+        rep_set.seting(objreport, "", "", "", "")
 
         ' This selects rows with id '1' plus those of the current year. codesalmali is placed in
         ' the formula without quotes, so it must be valid as a number there.
-        x.RecordSelectionFormula = " {hasab_kol.id}='1' or {hasab_kol.salmali}=" & codesalmali & " "
-        Form_gozaresh.CrystalReportViewer1.ReportSource = x
+        objreport.RecordSelectionFormula = " {hasab_kol.id}='1' or {hasab_kol.salmali}=" & codesalmali & " "
+        Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
         Form_gozaresh.ShowDialog()
     End Sub
 
@@ -51,14 +51,14 @@ Partial Public Class Form_tarif_hasab_a
         End If
         If e.KeyCode = Keys.F6 Then
 
-            Dim x As New hasabkol
+            Dim objreport As New hasabkol
 
 
-            rep_set.seting(x, "", "", "", "")
+            rep_set.seting(objreport, "", "", "", "")
 
             ' Same report and filter as print_a.
-            x.RecordSelectionFormula = " {hasab_kol.id}='1' or {hasab_kol.salmali}=" & codesalmali & " "
-            Form_gozaresh.CrystalReportViewer1.ReportSource = x
+            objreport.RecordSelectionFormula = " {hasab_kol.id}='1' or {hasab_kol.salmali}=" & codesalmali & " "
+            Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
             Form_gozaresh.ShowDialog()
         End If
         If e.KeyCode = Keys.F2 Then
@@ -94,10 +94,10 @@ Partial Public Class Form_tarif_hasab_a
     End Sub
 
     Private Sub print()
-        Dim x As New moein1
+        Dim objreport As New moein1
 
 
-        rep_set.seting(x, "", "", "", "")
+        rep_set.seting(objreport, "", "", "", "")
         Dim s_code As String
         ' With no general account in TextBox14, the report covers every sub-account of the year.
         ' Val keeps only the leading number, so "12a" filters on 12.
@@ -107,8 +107,8 @@ Partial Public Class Form_tarif_hasab_a
             s_code = ""
         End If
 
-        x.RecordSelectionFormula = " {moein.salmali}=" & codesalmali & "" & s_code
-        Form_gozaresh.CrystalReportViewer1.ReportSource = x
+        objreport.RecordSelectionFormula = " {moein.salmali}=" & codesalmali & "" & s_code
+        Form_gozaresh.CrystalReportViewer1.ReportSource = objreport
         Form_gozaresh.ShowDialog()
     End Sub
 
