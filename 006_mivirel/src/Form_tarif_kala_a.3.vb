@@ -98,13 +98,13 @@ Partial Public Class Form_tarif_kala_a
                 da.Fill(ds, "kala")
 
 
-                Dim tt As New DataView(ds.Tables("kala"))
+                Dim dv As New DataView(ds.Tables("kala"))
 
                 ' DataView.Find only works after Sort is set, and it returns -1 when no row
                 ' matches.
-                tt.Sort = "code2"
+                dv.Sort = "code2"
                 Dim rowindex As Integer
-                rowindex = tt.Find(TextBox7.Text)
+                rowindex = dv.Find(TextBox7.Text)
                 If rowindex < 0 Then
                     Pmsgbox.ShowMessage(1, " کالای مورد نظر  موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
