@@ -42,7 +42,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
                             cmd.CommandText = " delete from mojode_aval_dore where  code_a=@code_a and  salmali=@salmali"
                             ' Val turns non-numeric text into 0, so the parameter becomes "0" rather than
                             ' failing.
-                            cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox6.Text.ToString)))
+                            cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox6.Text)))
                             cmd.Parameters.AddWithValue("@salmali", CStr(codesalmali))
                             cmd.CommandType = CommandType.Text
                             cmd.ExecuteNonQuery()
@@ -74,12 +74,12 @@ Partial Public Class Form_mojode_aval_dorea_r1
                             dt_mojodea_2.Columns.Add("code_m")
                             dt_mojodea_2.Columns.Add("name_m")
 
-                            dt_mojodea3 = DirectCast(objDbfunctions.FunQry(" SELECT *  from mojode_aval_dore   where   code_a='" & Val(TextBox6.Text.ToString) & "' and  salmali='" & codesalmali & "' ", ClsFunction.DataType.DataTable), DataTable)
+                            dt_mojodea3 = DirectCast(objDbfunctions.FunQry(" SELECT *  from mojode_aval_dore   where   code_a='" & Val(TextBox6.Text) & "' and  salmali='" & codesalmali & "' ", ClsFunction.DataType.DataTable), DataTable)
                             If dt_mojodea3.Rows.Count < 1 Then
 
                                 ' The grouping gives one row per code_a, code_k_g and code_k_k, so
                                 ' each combination gets at most one balance.
-                                dt_kala1 = DirectCast(objDbfunctions.FunQry(" SELECT code_a,code_k_g,code_k_k,expr1,name_k,name_a,'' as vahad_k FROM kardaks_kala where  code_a='" & Val(TextBox6.Text.ToString) & "' and   salmali='" & Val(dt_sal11.Rows(0)(0).ToString) & "' and Expr2 <>16  and Expr2 <>15 and name_a<>'' group by  code_a,code_k_g,code_k_k,expr1,name_k,name_a  order by  code_a,code_k_g,code_k_k", ClsFunction.DataType.DataTable), DataTable)
+                                dt_kala1 = DirectCast(objDbfunctions.FunQry(" SELECT code_a,code_k_g,code_k_k,expr1,name_k,name_a,'' as vahad_k FROM kardaks_kala where  code_a='" & Val(TextBox6.Text) & "' and   salmali='" & Val(dt_sal11.Rows(0)(0).ToString) & "' and Expr2 <>16  and Expr2 <>15 and name_a<>'' group by  code_a,code_k_g,code_k_k,expr1,name_k,name_a  order by  code_a,code_k_g,code_k_k", ClsFunction.DataType.DataTable), DataTable)
                                 Dim z As Integer, code_kol_g As Integer, code_kol_m As Integer
                                 Dim n As Integer
                                 Dim n1 As Integer
