@@ -68,7 +68,7 @@ Partial Public Class Form_DarkhastAsAnbar
 
             ' Item(2) relies on the column order of SELECT *; the third column is shown as the
             ' name. Only the first row is used.
-            TextBox14.Text = Trim(CType(ds.Tables("hasab_moein").Rows(0).Item(2).ToString, String))
+            TextBox14.Text = Trim(ds.Tables("hasab_moein").Rows(0).Item(2).ToString)
 
         Else
             TextBox14.Text = ""
@@ -386,7 +386,7 @@ Partial Public Class Form_DarkhastAsAnbar
             ' The key is code1 and code2 joined as text. For example, code1 101 and code2 5 give
             ' "1015". Code1 10 with code2 15 also gives "1015". The loop does not stop at a match,
             ' so the last matching row wins.
-            If Trim(Trim(CType(ds.Tables("hasab_moein").Rows(i).Item(0).ToString, String)) & Trim(CType(ds.Tables("hasab_moein").Rows(i).Item(1).ToString, String))) = Trim(t3.Text) Then
+            If Trim(Trim(ds.Tables("hasab_moein").Rows(i).Item(0).ToString) & Trim(ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t3.Text) Then
                 k = 1
                 radif = i
             End If
@@ -395,7 +395,7 @@ Partial Public Class Form_DarkhastAsAnbar
         If k = 0 Then
             t4.Text = ""
         Else
-            t4.Text = Trim(CType(ds.Tables("hasab_moein").Rows(radif).Item(2).ToString, String))
+            t4.Text = Trim(ds.Tables("hasab_moein").Rows(radif).Item(2).ToString)
 
             ' These are set only when a row matched; otherwise they stay at the 0 set above.
             Code1D = Val(ds.Tables("hasab_moein").Rows(radif).Item(0).ToString)
