@@ -19,7 +19,7 @@ Public Class Form_entakhab_moein
         da.SelectCommand.Connection = Form_voroda.con
         da.SelectCommand.CommandText = "SELECT code2,name2 FROM hasab_moein  where code1=@code1 and  ( salmali=@salmali ) "
         da.SelectCommand.Parameters.AddWithValue("@code1", Val(Form_pish_farzea.DataGridView2.CurrentRow.Cells(2).Value.ToString))
-        da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+        da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "hasab_moein")
 
@@ -108,7 +108,7 @@ Public Class Form_entakhab_moein
             ' Val drops leading zeros before the pattern is built. Typing "012" searches "%12%",
             ' which also matches 120 and 312.
             da.SelectCommand.Parameters.AddWithValue("@code2", "%" & Val(TextBox1.Text) & "%")
-            da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "hasab_moein")
         Else
@@ -116,7 +116,7 @@ Public Class Form_entakhab_moein
             da.SelectCommand.Connection = Form_voroda.con
             da.SelectCommand.CommandText = "SELECT code2 , name2 FROM hasab_moein  where code1=@code1 and ( salmali=@salmali ) "
             da.SelectCommand.Parameters.AddWithValue("@code1", Val(Form_pish_farzea.DataGridView2.CurrentRow.Cells(2).Value.ToString))
-            da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "hasab_moein")
         End If
@@ -148,7 +148,7 @@ Public Class Form_entakhab_moein
             ' code1 goes as trimmed text here, so AddWithValue types it as a string. The code
             ' handler sends the Double from Val.
             da.SelectCommand.Parameters.AddWithValue("@code1", Trim(Form_pish_farzea.DataGridView2.CurrentRow.Cells(2).Value.ToString))
-            da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             ' "ali" becomes "%ali%". Any % or _ the user types still acts as a LIKE wildcard.
             da.SelectCommand.Parameters.AddWithValue("@name2", "%" & Trim(TextBox2.Text) & "%")
             da.SelectCommand.CommandType = CommandType.Text
@@ -158,7 +158,7 @@ Public Class Form_entakhab_moein
             da.SelectCommand.Connection = Form_voroda.con
             da.SelectCommand.CommandText = "SELECT code2 , name2 FROM hasab_moein  where code1=@code1 and ( salmali=@salmali ) "
             da.SelectCommand.Parameters.AddWithValue("@code1", Trim(Form_pish_farzea.DataGridView2.CurrentRow.Cells(2).Value.ToString))
-            da.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+            da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "hasab_moein")
         End If

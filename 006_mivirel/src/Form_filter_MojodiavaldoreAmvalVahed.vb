@@ -44,7 +44,7 @@ Public Class Form_filter_MojodiavaldoreAmvalVahed
         ' This reloads every item of the fiscal year on each keystroke and uses the connection of
         ' Form_voroda.
         adp.SelectCommand.CommandText = "SELECT *FROM kala where  ( salmali=@salmali)"
-        adp.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+        adp.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         adp.SelectCommand.CommandType = CommandType.Text
         adp.Fill(ds, "kala")
         Dim sandogh As Integer = 0
@@ -257,7 +257,7 @@ Public Class Form_filter_MojodiavaldoreAmvalVahed
         ' t8 is looked up only among rows with code1=102, and t10 among rows with code1=101.
         ' Column 1 holds the code and column 2 the name shown.
         adp.SelectCommand.CommandText = "SELECT *FROM hasab_moein where  ( salmali=@salmali) and code1=102 "
-        adp.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+        adp.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         adp.SelectCommand.CommandType = CommandType.Text
         adp.Fill(ds, "hasab_moein")
         Dim vojood As Integer
@@ -292,7 +292,7 @@ Public Class Form_filter_MojodiavaldoreAmvalVahed
         adp.SelectCommand = New SqlClient.SqlCommand
         adp.SelectCommand.Connection = Form_voroda.con
         adp.SelectCommand.CommandText = "SELECT *FROM hasab_moein where  ( salmali=@salmali) and code1=101 "
-        adp.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+        adp.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         adp.SelectCommand.CommandType = CommandType.Text
         adp.Fill(ds, "hasab_moein")
         Dim vojood As Integer

@@ -43,7 +43,7 @@ Partial Public Class Form_mojode_aval_dorea_r1
                             ' Val turns non-numeric text into 0, so the parameter becomes "0" rather than
                             ' failing.
                             cmd.Parameters.AddWithValue("@code_a", CStr(Val(TextBox6.Text)))
-                            cmd.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+                            cmd.Parameters.AddWithValue("@salmali", codesalmali)
                             cmd.CommandType = CommandType.Text
                             cmd.ExecuteNonQuery()
                             Dim dt_mojodea3 As New DataTable

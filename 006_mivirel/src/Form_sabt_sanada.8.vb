@@ -24,7 +24,7 @@ Partial Public Class Form_sabt_sanada
                 adapter.SelectCommand.Parameters.AddWithValue("@code_s", Me.DataGridView2.CurrentRow.Cells(0).Value)
                 ' The lookup also matches on codesalmali, so the same code_s under another salmali
                 ' is not read.
-                adapter.SelectCommand.Parameters.AddWithValue("@salmali", CStr(codesalmali))
+                adapter.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
                 adapter.SelectCommand.CommandType = CommandType.Text
                 adapter.Fill(ds, "sanad")
                 ' Only a falag of exactly "1" after trimming blocks the voucher; any other value,
