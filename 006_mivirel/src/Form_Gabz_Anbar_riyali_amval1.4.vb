@@ -165,12 +165,12 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
 
                     Dim radif1 As Integer
 
-                    Dim t1 As Integer = DataGridView1.Rows.Count
-                    Dim tmp1 As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                    Dim radif_jari As Integer = DataGridView1.CurrentRow.Cells(0).Value
                     ' Runs from the highest row down to the selected one so that moving r to r+1
                     ' never meets a row still holding r+1. Ascending order would move the same row
                     ' again on every pass. This assumes r runs 1..Rows.Count with no gaps.
-                    For radif1 = t1 To tmp1 Step -1
+                    For radif1 = radif_akhar To radif_jari Step -1
 
                         Dim CMD_up As New SqlClient.SqlCommand
                         CMD_up.Connection = Form_voroda.con
@@ -255,14 +255,14 @@ Partial Public Class Form_Gabz_Anbar_riyali_amval1
                     cmd_del.ExecuteNonQuery()
                     Dim da_show As New SqlClient.SqlDataAdapter
                     Dim ds_show As New Data.DataSet
-                    Dim t1 As Integer = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString()) + 1
+                    Dim radif_aval As Integer = Val(DataGridView1.CurrentRow.Cells(0).Value.ToString()) + 1
 
-                    Dim tmp1 As Integer = DataGridView1.Rows.Count
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
                     Dim radif1 As Integer
                     ' Ascending is required here, the reverse of insert: the deleted row left a
                     ' gap at r-1, so each row moves down into a free slot. Rows.Count is still the
                     ' count from before the delete because db_show has not run yet.
-                    For radif1 = t1 To tmp1
+                    For radif1 = radif_aval To radif_akhar
 
                         Dim CMD_up As New SqlClient.SqlCommand
                         CMD_up.Connection = Form_voroda.con
