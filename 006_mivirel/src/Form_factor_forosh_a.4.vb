@@ -75,10 +75,8 @@ Partial Public Class Form_factor_forosh_a
 
     Private Sub sabt2()
         Dim command2 As SqlCommand
-        Dim mm As Long
 
         If DataGridView1.Rows.Count > 0 Then
-            mm = 0
             ' The row is written only when quantity ≤ 9999999.99 and unit price ≤ 99999999999.99.
             ' Otherwise nothing is saved and no message is shown here.
             If Val(DataGridView1.CurrentRow.Cells(6).Value.ToString) <= 9999999.99 And Val(DataGridView1.CurrentRow.Cells(7).Value.ToString) <= 99999999999.99 Then
