@@ -158,14 +158,14 @@ Partial Public Class Form_chek_aval_dore_moshtary_a
         Catch ex As Exception
 
         End Try
-        Dim dd As New SqlDataAdapter
+        Dim da As New SqlDataAdapter
         Dim ds As New DataSet
-        dd.SelectCommand = New SqlCommand()
-        dd.SelectCommand.Connection = Form_voroda.con
-        dd.SelectCommand.CommandText = "SELECT chek_aval_moshtary,sabt_chek_aval_m_n_s,sabt_chek_aval_m_n_b,sabt_chek_aval_m_v  FROM  falag_form  where  salmali=@salmali"
-        dd.SelectCommand.CommandType = CommandType.Text
-        dd.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
-        dd.Fill(ds, "s")
+        da.SelectCommand = New SqlCommand()
+        da.SelectCommand.Connection = Form_voroda.con
+        da.SelectCommand.CommandText = "SELECT chek_aval_moshtary,sabt_chek_aval_m_n_s,sabt_chek_aval_m_n_b,sabt_chek_aval_m_v  FROM  falag_form  where  salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
+        da.Fill(ds, "s")
         If Trim(ds.Tables("s").Rows(0).Item(0).ToString) = 0 Then
             TextBox1.Text = 1
             Dim COM2 As New SqlClient.SqlCommand
