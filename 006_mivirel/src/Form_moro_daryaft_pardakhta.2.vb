@@ -231,7 +231,7 @@ Partial Public Class Form_moro_daryaft_pardakhta
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
             If DataGridView1.Rows(i).Cells(12).Value = True Then
                 Dim da1 As SqlDataAdapter = New SqlDataAdapter
-                Dim dd As System.Data.DataSet = New System.Data.DataSet
+                Dim ds1 As System.Data.DataSet = New System.Data.DataSet
                 da1.SelectCommand = New SqlCommand
                 da1.SelectCommand.Connection = Form_voroda.con
                 da1.SelectCommand.CommandText = " SELECT  sanad from daryaft1 where code_d=@code_d and  salmali=@salmali and sanad <> '0' and sanad is not  null"
@@ -239,22 +239,22 @@ Partial Public Class Form_moro_daryaft_pardakhta
                 da1.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
                 da1.SelectCommand.CommandType = CommandType.Text
 
-                da1.Fill(dd, "anbar")
+                da1.Fill(ds1, "anbar")
 
                 da1.SelectCommand.CommandText = " SELECT  falag  from daryaft1 where code_d=@code_d and  salmali=@salmali "
                 da1.SelectCommand.CommandType = CommandType.Text
 
-                da1.Fill(dd, "sabt")
+                da1.Fill(ds1, "sabt")
 
-                If Val(dd.Tables("sabt").Rows(0).Item(0).ToString) = 1 Then
+                If Val(ds1.Tables("sabt").Rows(0).Item(0).ToString) = 1 Then
                     l = 3
                     Exit For
-                ElseIf dd.Tables("anbar").Rows.Count > 0 Then
+                ElseIf ds1.Tables("anbar").Rows.Count > 0 Then
                     l = 2
                     Exit For
                 Else
                     l = 1
-                    dd = Nothing
+                    ds1 = Nothing
                 End If
             End If
         Next
@@ -267,7 +267,7 @@ Partial Public Class Form_moro_daryaft_pardakhta
             If DataGridView2.Rows(i).Cells(13).Value = True Then
 
                 Dim da1 As SqlDataAdapter = New SqlDataAdapter
-                Dim dd As System.Data.DataSet = New System.Data.DataSet
+                Dim ds1 As System.Data.DataSet = New System.Data.DataSet
                 da1.SelectCommand = New SqlCommand
                 da1.SelectCommand.Connection = Form_voroda.con
                 da1.SelectCommand.CommandText = " SELECT  sanad from pardakht1 where code_p=@code_p and  salmali=@salmali and sanad <> '0' and sanad is not  null"
@@ -275,22 +275,22 @@ Partial Public Class Form_moro_daryaft_pardakhta
                 da1.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
                 da1.SelectCommand.CommandType = CommandType.Text
 
-                da1.Fill(dd, "anbar")
+                da1.Fill(ds1, "anbar")
 
                 da1.SelectCommand.CommandText = " SELECT  falag  from pardakht1 where code_p=@code_p and  salmali=@salmali "
                 da1.SelectCommand.CommandType = CommandType.Text
 
-                da1.Fill(dd, "sabt")
+                da1.Fill(ds1, "sabt")
 
-                If Val(dd.Tables("sabt").Rows(0).Item(0).ToString) = 1 Then
+                If Val(ds1.Tables("sabt").Rows(0).Item(0).ToString) = 1 Then
                     l = 3
                     Exit For
-                ElseIf dd.Tables("anbar").Rows.Count > 0 Then
+                ElseIf ds1.Tables("anbar").Rows.Count > 0 Then
                     l = 2
                     Exit For
                 Else
                     l = 1
-                    dd = Nothing
+                    ds1 = Nothing
                 End If
             End If
         Next
