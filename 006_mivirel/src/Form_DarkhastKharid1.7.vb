@@ -258,12 +258,12 @@ Partial Public Class Form_DarkhastKharid1
                 If DataGridView1.Rows.Count > 0 Then
                     ' The loop runs from the grid's row count down to the selected row's r in cell
                     ' 0.
-                    Dim rr2 As Integer = DataGridView1.Rows.Count
-                    Dim rr3 As Integer = DataGridView1.CurrentRow.Cells(0).Value
+                    Dim radif_akhar As Integer = DataGridView1.Rows.Count
+                    Dim radif_jari As Integer = DataGridView1.CurrentRow.Cells(0).Value
                     ' Each row's r is shifted up by one, going downward so that each update moves
                     ' into a slot already vacated. With rows 1–5 and row 3 selected, rows 5, 4 and
                     ' 3 become 6, 5 and 4.
-                    For rr As Integer = rr2 To rr3 Step -1
+                    For rr As Integer = radif_akhar To radif_jari Step -1
                         Dim qq As New SqlClient.SqlCommand
                         qq.Connection = Form_voroda.con
                         qq.CommandText = " update Darkhastkharid2 set r=@r  where   code_g='" & Val(t1.Text) & "' and salmali='" & codesalmali & "' and r='" & rr & "'"
