@@ -132,8 +132,7 @@ Partial Public Class Form_SoratjalaseTahvil
 
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim kk As Boolean = data()
-            If kk = True Then
+            If data() = True Then
                 Me.ActiveControl = TextBox15
                 TextBox15.SelectAll()
                 ' sabt1 runs only after the date is accepted, with focus already on the
