@@ -275,11 +275,11 @@ Public Class G_Frm_M_ListBankMelli2Asli
                     Dim shomare_hesabeghabli As String = ""
                     For il As Integer = 0 To dt.Rows.Count - 1
                         jam_ += 1
-                        Dim kjkj As String = il + 1
+                        Dim radif As String = il + 1
 
-                        If Len(kjkj) < 5 Then
-                            For i As Integer = 1 To 5 - Len(kjkj)
-                                kjkj = "0" + kjkj
+                        If Len(radif) < 5 Then
+                            For i As Integer = 1 To 5 - Len(radif)
+                                radif = "0" + radif
                             Next
                         End If
 
@@ -299,7 +299,7 @@ Public Class G_Frm_M_ListBankMelli2Asli
                             Next
                         End If
 
-                        tarikh_vorod = kjkj & shomare_hesab & massss & "000000000000000"
+                        tarikh_vorod = radif & shomare_hesab & massss & "000000000000000"
                         shomare_hesabeghabli = shomare_hesab
                         theWriter.WriteLine(tarikh_vorod)
                     Next
