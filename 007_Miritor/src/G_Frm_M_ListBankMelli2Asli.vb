@@ -291,15 +291,15 @@ Public Class G_Frm_M_ListBankMelli2Asli
                             Next
                         End If
 
-                        Dim massss As String = Trim(Math.Round(dt.Rows(il).Item("magdar")).ToString)
+                        Dim mablag As String = Trim(Math.Round(dt.Rows(il).Item("magdar")).ToString)
 
-                        If Len(massss) < 15 Then
-                            For i As Integer = 1 To 15 - Len(massss)
-                                massss = "0" + massss
+                        If Len(mablag) < 15 Then
+                            For i As Integer = 1 To 15 - Len(mablag)
+                                mablag = "0" + mablag
                             Next
                         End If
 
-                        tarikh_vorod = radif & shomare_hesab & massss & "000000000000000"
+                        tarikh_vorod = radif & shomare_hesab & mablag & "000000000000000"
                         shomare_hesabeghabli = shomare_hesab
                         theWriter.WriteLine(tarikh_vorod)
                     Next
