@@ -19,12 +19,12 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
         Catch ex As Exception
         End Try
         '--------------------------------------------------------------
-        Dim aa As DataGridViewCellStyle
-        aa = New DataGridViewCellStyle()
-        aa.BackColor = Color.WhiteSmoke
+        Dim altRowStyle As DataGridViewCellStyle
+        altRowStyle = New DataGridViewCellStyle()
+        altRowStyle.BackColor = Color.WhiteSmoke
         ' Both grids use the same style object, so changing it changes both.
-        DataGridView1.AlternatingRowsDefaultCellStyle = aa
-        DataGridView2.AlternatingRowsDefaultCellStyle = aa
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
+        DataGridView2.AlternatingRowsDefaultCellStyle = altRowStyle
 
         '-------------------------------------------------------------
         RadioButton1.Checked = True
