@@ -284,9 +284,9 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
 
     Private Sub Form18_e_sanad_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        Dim A As New DataGridViewCellStyle
-        A.BackColor = Color.WhiteSmoke
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = A
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        Me.DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
         Dim Dt As New DataTable
         Dim date_s As String = ""
