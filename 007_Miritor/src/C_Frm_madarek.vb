@@ -411,11 +411,11 @@ Public Class C_Frm_madarek
     Private Sub Form_Estekhtam_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         reset_madrak()
 
-        Dim r As New DataGridViewCellStyle
-        With r
+        Dim altRowStyle As New DataGridViewCellStyle
+        With altRowStyle
             .BackColor = Color.WhiteSmoke
         End With
-        DataGridView1.AlternatingRowsDefaultCellStyle = r
+        DataGridView1.AlternatingRowsDefaultCellStyle = altRowStyle
 
     End Sub
 
