@@ -452,11 +452,11 @@ Partial Public Class D_Frm_Av_Eydi
         TabControl2.SelectedTab = TabItem1
         reset_Eydi()
 
-        Dim d As New DataGridViewCellStyle
-        d.BackColor = Color.WhiteSmoke
-        DataGridView2.AlternatingRowsDefaultCellStyle = d
-        DataGridView3.AlternatingRowsDefaultCellStyle = d
-        DataGridView4.AlternatingRowsDefaultCellStyle = d
+        Dim altRowStyle As New DataGridViewCellStyle
+        altRowStyle.BackColor = Color.WhiteSmoke
+        DataGridView2.AlternatingRowsDefaultCellStyle = altRowStyle
+        DataGridView3.AlternatingRowsDefaultCellStyle = altRowStyle
+        DataGridView4.AlternatingRowsDefaultCellStyle = altRowStyle
 
     End Sub
 
