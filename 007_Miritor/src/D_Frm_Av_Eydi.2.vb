@@ -76,9 +76,9 @@ Partial Public Class D_Frm_Av_Eydi
     ''' The settings row must exist first, because the dialog is given its code (code_khososiat).
     ''' </summary>
     Private Sub ButtonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX1.Click
-        Dim a As Boolean
-        a = sabte_farii()
-        If a Then
+        Dim flag As Boolean
+        flag = sabte_farii()
+        If flag Then
         Else
             Exit Sub
         End If
