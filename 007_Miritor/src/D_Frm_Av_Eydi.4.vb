@@ -366,11 +366,11 @@ Partial Public Class D_Frm_Av_Eydi
 
 
                 If dt.Rows.Count > 0 And (Not TextBox2.Enabled) Then
-                    Dim ff As Boolean
+                    Dim baz_shode As Boolean
                     ' A true flag means another session has this bonus open past TabItem1, so
                     ' leaving TabItem1 is refused.
-                    ff = dt.Rows(0).Item(0) = True
-                    If ff Then
+                    baz_shode = dt.Rows(0).Item(0) = True
+                    If baz_shode Then
 
                         Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر دیگری باز شده است", "خطا", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         e.Cancel = True
