@@ -18,11 +18,11 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
 
         ' The loop below overwrites set_data's unit codes for each unit, so the current values are
         ' kept here and put back after the loop.
-        Dim a As String = set_data.code_a
-        Dim c2 As String = set_data.code_sh
-        Dim b As String = set_data.code_b
-        Dim d As String = set_data.code_da
-        Dim y As String = set_data.code_dy
+        Dim saved_code_a As String = set_data.code_a
+        Dim saved_code_sh As String = set_data.code_sh
+        Dim saved_code_b As String = set_data.code_b
+        Dim saved_code_da As String = set_data.code_da
+        Dim saved_code_dy As String = set_data.code_dy
         Dim dt1 As New DataTable
 
 
@@ -33,7 +33,7 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Else
             ' Selecting literals gives a one-row table with the same five columns as the dehyari
             ' query. Single quotes are doubled so each value stays one N'' literal.
-            dt1 = objDbfunctions.FunQry(" select N'" & Replace(a, "'", "''") & "',N'" & Replace(c2, "'", "''") & "',N'" & Replace(b, "'", "''") & "',N'" & Replace(d, "'", "''") & "',N'" & Replace(y, "'", "''") & "' ", ClsFunction.DataType.DataTable)
+            dt1 = objDbfunctions.FunQry(" select N'" & Replace(saved_code_a, "'", "''") & "',N'" & Replace(saved_code_sh, "'", "''") & "',N'" & Replace(saved_code_b, "'", "''") & "',N'" & Replace(saved_code_da, "'", "''") & "',N'" & Replace(saved_code_dy, "'", "''") & "' ", ClsFunction.DataType.DataTable)
         End If
 
         Try
@@ -148,11 +148,11 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
         Finally
 
         ' Puts back the unit codes saved before the loop.
-        set_data.code_a = a
-        set_data.code_sh = c2
-        set_data.code_b = b
-        set_data.code_da = d
-        set_data.code_dy = y
+        set_data.code_a = saved_code_a
+        set_data.code_sh = saved_code_sh
+        set_data.code_b = saved_code_b
+        set_data.code_da = saved_code_da
+        set_data.code_dy = saved_code_dy
         End Try
 
 
