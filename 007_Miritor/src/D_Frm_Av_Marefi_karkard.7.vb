@@ -20,11 +20,11 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             Exit Function
         End If
 
-        Dim hesab_banki2_a As String = set_data.code_a
-        Dim hesab_banki2_sh As String = set_data.code_sh
-        Dim hesab_banki2_b As String = set_data.code_b
-        Dim hesab_banki2_da As String = set_data.code_da
-        Dim hesab_banki2_dy As String = set_data.code_dy
+        Dim saved_code_a As String = set_data.code_a
+        Dim saved_code_sh As String = set_data.code_sh
+        Dim saved_code_b As String = set_data.code_b
+        Dim saved_code_da As String = set_data.code_da
+        Dim saved_code_dy As String = set_data.code_dy
 
         Dim dt_hesab_banki2 As New DataTable
         ' When NoeMali is 3, the link is written once for every dehyari row with sabt='1'.
@@ -32,7 +32,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
         If set_narmafzar.NoeMali = 3 Then
             dt_hesab_banki2 = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
         Else
-            dt_hesab_banki2 = objDbfunctions.FunQry(" select '" & hesab_banki2_a & "','" & hesab_banki2_sh & "','" & hesab_banki2_b & "','" & hesab_banki2_da & "','" & hesab_banki2_dy & "' ", ClsFunction.DataType.DataTable)
+            dt_hesab_banki2 = objDbfunctions.FunQry(" select '" & saved_code_a & "','" & saved_code_sh & "','" & saved_code_b & "','" & saved_code_da & "','" & saved_code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
 
         Try
@@ -129,7 +129,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             Next
         End If
         Finally
-        set_data.code_a = hesab_banki2_a : set_data.code_sh = hesab_banki2_sh : set_data.code_b = hesab_banki2_b : set_data.code_da = hesab_banki2_da : set_data.code_dy = hesab_banki2_dy
+        set_data.code_a = saved_code_a : set_data.code_sh = saved_code_sh : set_data.code_b = saved_code_b : set_data.code_da = saved_code_da : set_data.code_dy = saved_code_dy
         End Try
 
         reset_khososiat()
