@@ -26,26 +26,26 @@ Partial Public Class D_Frm_Av_Marefi_karkard
         Dim saved_code_da As String = set_data.code_da
         Dim saved_code_dy As String = set_data.code_dy
 
-        Dim dt_hesab_banki2 As New DataTable
+        Dim dt_dehyari As New DataTable
         ' When NoeMali is 3, the link is written once for every dehyari row with sabt='1'.
         ' Otherwise a single row is built from the current set_data codes.
         If set_narmafzar.NoeMali = 3 Then
-            dt_hesab_banki2 = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
         Else
-            dt_hesab_banki2 = objDbfunctions.FunQry(" select '" & saved_code_a & "','" & saved_code_sh & "','" & saved_code_b & "','" & saved_code_da & "','" & saved_code_dy & "' ", ClsFunction.DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select '" & saved_code_a & "','" & saved_code_sh & "','" & saved_code_b & "','" & saved_code_da & "','" & saved_code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
 
         Try
-        If dt_hesab_banki2.Rows.Count > 0 Then
+        If dt_dehyari.Rows.Count > 0 Then
 
             ' The loop overwrites the shared set_data codes; they are put back after the loop,
             ' also when the save stops inside it.
-            For i As Integer = 0 To (dt_hesab_banki2.Rows.Count - 1)
-                set_data.code_a = dt_hesab_banki2.Rows(i)(0).ToString
-                set_data.code_sh = dt_hesab_banki2.Rows(i)(1).ToString
-                set_data.code_b = dt_hesab_banki2.Rows(i)(2).ToString
-                set_data.code_da = dt_hesab_banki2.Rows(i)(3).ToString
-                set_data.code_dy = dt_hesab_banki2.Rows(i)(4).ToString
+            For i As Integer = 0 To (dt_dehyari.Rows.Count - 1)
+                set_data.code_a = dt_dehyari.Rows(i)(0).ToString
+                set_data.code_sh = dt_dehyari.Rows(i)(1).ToString
+                set_data.code_b = dt_dehyari.Rows(i)(2).ToString
+                set_data.code_da = dt_dehyari.Rows(i)(3).ToString
+                set_data.code_dy = dt_dehyari.Rows(i)(4).ToString
 
 
                 ' This looks for an existing link by code_makhfi, item name, employment type and
