@@ -78,10 +78,10 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
 
         End If
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
-        Dim a1, a2, a3, a4, a5 As String
+        Dim saved_code_a, saved_code_sh, saved_code_b, saved_code_da, saved_code_dy As String
         ' The loop below overwrites the shared code_a … code_dy fields, so the current
         ' organisation codes are kept here. Every exit after the loop starts must put them back.
-        a1 = code_a : a2 = code_sh : a3 = code_b : a4 = code_da : a5 = code_dy
+        saved_code_a = code_a : saved_code_sh = code_sh : saved_code_b = code_b : saved_code_da = code_da : saved_code_dy = code_dy
         Dim dt_hayat As New DataTable
         ' NoeMali 3 saves the entry for every dehyari row with sabt '1'. Otherwise a one-row table
         ' of the current codes is built, so the same loop serves both cases.
@@ -89,11 +89,11 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
             dt_hayat = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
         Else
             Dim cmd_hayat As New SqlClient.SqlCommand(" select @a1,@a2,@a3,@a4,@a5 ", ClsFunction.setcon())
-            cmd_hayat.Parameters.AddWithValue("@a1", a1)
-            cmd_hayat.Parameters.AddWithValue("@a2", a2)
-            cmd_hayat.Parameters.AddWithValue("@a3", a3)
-            cmd_hayat.Parameters.AddWithValue("@a4", a4)
-            cmd_hayat.Parameters.AddWithValue("@a5", a5)
+            cmd_hayat.Parameters.AddWithValue("@a1", saved_code_a)
+            cmd_hayat.Parameters.AddWithValue("@a2", saved_code_sh)
+            cmd_hayat.Parameters.AddWithValue("@a3", saved_code_b)
+            cmd_hayat.Parameters.AddWithValue("@a4", saved_code_da)
+            cmd_hayat.Parameters.AddWithValue("@a5", saved_code_dy)
             dt_hayat = fill_table(cmd_hayat)
         End If
         If dt_hayat.Rows.Count > 0 Then
@@ -176,17 +176,17 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
                         Pmsgbox.ShowMessage(1, "به علت حجم بسیار بالای اطلاعات ثبت انجام نشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                         ' The codes are restored before leaving so the form keeps pointing at the
                         ' current organisation.
-                        code_a = a1 : code_sh = a2 : code_b = a3 : code_da = a4 : code_dy = a5
+                        code_a = saved_code_a : code_sh = saved_code_sh : code_b = saved_code_b : code_da = saved_code_da : code_dy = saved_code_dy
                         Exit Sub
                     End If
                     Pmsgbox.ShowMessage(1, ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
-                    code_a = a1 : code_sh = a2 : code_b = a3 : code_da = a4 : code_dy = a5
+                    code_a = saved_code_a : code_sh = saved_code_sh : code_b = saved_code_b : code_da = saved_code_da : code_dy = saved_code_dy
                     Exit Sub
                 End Try
             Next
 
         End If
-        code_a = a1 : code_sh = a2 : code_b = a3 : code_da = a4 : code_dy = a5
+        code_a = saved_code_a : code_sh = saved_code_sh : code_b = saved_code_b : code_da = saved_code_da : code_dy = saved_code_dy
 
 
         set_sabt()
