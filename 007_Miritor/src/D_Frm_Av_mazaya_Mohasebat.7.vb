@@ -82,29 +82,29 @@ Partial Public Class D_Frm_Av_mazaya_Mohasebat
         ' The loop below overwrites the shared code_a … code_dy fields, so the current
         ' organisation codes are kept here. Every exit after the loop starts must put them back.
         saved_code_a = code_a : saved_code_sh = code_sh : saved_code_b = code_b : saved_code_da = code_da : saved_code_dy = code_dy
-        Dim dt_hayat As New DataTable
+        Dim dt_dehyari As New DataTable
         ' NoeMali 3 saves the entry for every dehyari row with sabt '1'. Otherwise a one-row table
         ' of the current codes is built, so the same loop serves both cases.
         If NoeMali = 3 Then
-            dt_hayat = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
         Else
-            Dim cmd_hayat As New SqlClient.SqlCommand(" select @a1,@a2,@a3,@a4,@a5 ", ClsFunction.setcon())
-            cmd_hayat.Parameters.AddWithValue("@a1", saved_code_a)
-            cmd_hayat.Parameters.AddWithValue("@a2", saved_code_sh)
-            cmd_hayat.Parameters.AddWithValue("@a3", saved_code_b)
-            cmd_hayat.Parameters.AddWithValue("@a4", saved_code_da)
-            cmd_hayat.Parameters.AddWithValue("@a5", saved_code_dy)
-            dt_hayat = fill_table(cmd_hayat)
+            Dim cmd_dehyari As New SqlClient.SqlCommand(" select @a1,@a2,@a3,@a4,@a5 ", ClsFunction.setcon())
+            cmd_dehyari.Parameters.AddWithValue("@a1", saved_code_a)
+            cmd_dehyari.Parameters.AddWithValue("@a2", saved_code_sh)
+            cmd_dehyari.Parameters.AddWithValue("@a3", saved_code_b)
+            cmd_dehyari.Parameters.AddWithValue("@a4", saved_code_da)
+            cmd_dehyari.Parameters.AddWithValue("@a5", saved_code_dy)
+            dt_dehyari = fill_table(cmd_dehyari)
         End If
-        If dt_hayat.Rows.Count > 0 Then
+        If dt_dehyari.Rows.Count > 0 Then
 
-            For i As Integer = 0 To dt_hayat.Rows.Count - 1
+            For i As Integer = 0 To dt_dehyari.Rows.Count - 1
 
-                code_a = dt_hayat.Rows(i)(0).ToString
-                code_sh = dt_hayat.Rows(i)(1).ToString
-                code_b = dt_hayat.Rows(i)(2).ToString
-                code_da = dt_hayat.Rows(i)(3).ToString
-                code_dy = dt_hayat.Rows(i)(4).ToString
+                code_a = dt_dehyari.Rows(i)(0).ToString
+                code_sh = dt_dehyari.Rows(i)(1).ToString
+                code_b = dt_dehyari.Rows(i)(2).ToString
+                code_da = dt_dehyari.Rows(i)(3).ToString
+                code_dy = dt_dehyari.Rows(i)(4).ToString
 
                 ' Each organisation is checked on its own, so one save can insert for some
                 ' councils and update others.
