@@ -28,22 +28,22 @@ Partial Public Class D_Frm_Av_marefi_Kosorat1
         saved_code_b = code_b
         saved_code_da = code_da
         Dim saved_code_dy As String = code_dy
-        Dim Dt_Chek_khososiate_CodeMakhfi As New DataTable
+        Dim dt_dehyari As New DataTable
         If NoeMali = 3 Then
-            Dt_Chek_khososiate_CodeMakhfi = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", DataType.DataTable)
         Else
-            Dt_Chek_khososiate_CodeMakhfi = objDbfunctions.FunQry(" select '" & saved_code_a & "','" & saved_code_sh & "','" & saved_code_b & "','" & saved_code_da & "','" & saved_code_dy & "' ", DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select '" & saved_code_a & "','" & saved_code_sh & "','" & saved_code_b & "','" & saved_code_da & "','" & saved_code_dy & "' ", DataType.DataTable)
         End If
         Try
-            If Dt_Chek_khososiate_CodeMakhfi.Rows.Count > 0 Then
+            If dt_dehyari.Rows.Count > 0 Then
 
 
-                For m As Integer = 0 To Dt_Chek_khososiate_CodeMakhfi.Rows.Count - 1
-                    code_a = Dt_Chek_khososiate_CodeMakhfi.Rows(m).Item(0).ToString
-                    code_sh = Dt_Chek_khososiate_CodeMakhfi.Rows(m).Item(1).ToString
-                    code_b = Dt_Chek_khososiate_CodeMakhfi.Rows(m).Item(2).ToString
-                    code_da = Dt_Chek_khososiate_CodeMakhfi.Rows(m).Item(3).ToString
-                    code_dy = Dt_Chek_khososiate_CodeMakhfi.Rows(m).Item(4).ToString
+                For m As Integer = 0 To dt_dehyari.Rows.Count - 1
+                    code_a = dt_dehyari.Rows(m).Item(0).ToString
+                    code_sh = dt_dehyari.Rows(m).Item(1).ToString
+                    code_b = dt_dehyari.Rows(m).Item(2).ToString
+                    code_da = dt_dehyari.Rows(m).Item(3).ToString
+                    code_dy = dt_dehyari.Rows(m).Item(4).ToString
                     dt = objDbfunctions.FunQry("SELECT mahe_sodor FROM p_av_kosorat_khososiat where code_makhfi='" & Val(TextboxX_chekadAll1.Text) & "' and name_kosorat = N'" & Replace(Trim(TextBoxX7.Text), "'", "''") & "' and code_estekhdam = '" & Val(DataGridView3.CurrentRow.Cells(0).Value.ToString) & "'       and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", DataType.DataTable)
                     Dim sql As New SqlCommand
                     sql.Connection = setcon()
