@@ -122,20 +122,20 @@ Partial Public Class D_Frm_Av_marefi_Taahodat_karfarma11
         code_b = set_data.code_b
         code_da = set_data.code_da
         code_dy = set_data.code_dy
-        Dim pdt As New DataTable
+        Dim dt_dehyari As New DataTable
         If set_narmafzar.NoeMali = 3 Then
-            pdt = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select code_a,code_sh,code_b,code_da,code_dy  from dehyari where sabt='1'   ", ClsFunction.DataType.DataTable)
         Else
-            pdt = objDbfunctions.FunQry(" select '" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "' ", ClsFunction.DataType.DataTable)
+            dt_dehyari = objDbfunctions.FunQry(" select '" & code_a & "','" & code_sh & "','" & code_b & "','" & code_da & "','" & code_dy & "' ", ClsFunction.DataType.DataTable)
         End If
         Try
-        If pdt.Rows.Count > 0 Then
-            For i = 0 To pdt.Rows.Count - 1
-                set_data.code_a = pdt.Rows(i).Item(0).ToString
-                set_data.code_sh = pdt.Rows(i).Item(1).ToString
-                set_data.code_b = pdt.Rows(i).Item(2).ToString
-                set_data.code_da = pdt.Rows(i).Item(3).ToString
-                set_data.code_dy = pdt.Rows(i).Item(4).ToString
+        If dt_dehyari.Rows.Count > 0 Then
+            For i = 0 To dt_dehyari.Rows.Count - 1
+                set_data.code_a = dt_dehyari.Rows(i).Item(0).ToString
+                set_data.code_sh = dt_dehyari.Rows(i).Item(1).ToString
+                set_data.code_b = dt_dehyari.Rows(i).Item(2).ToString
+                set_data.code_da = dt_dehyari.Rows(i).Item(3).ToString
+                set_data.code_dy = dt_dehyari.Rows(i).Item(4).ToString
 
                 dt = objDbfunctions.FunQry("SELECT name_taahodat FROM p_av_moarefi_taahodat where name_taahodat=N'" & Replace(Trim(TextBox2.Tag), "'", "''") & "'     and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  ", ClsFunction.DataType.DataTable)
                 Dim cmd As New SqlCommand
