@@ -278,11 +278,11 @@ Partial Public Class D_Frm_Av_Marefi_Mazaya1
             ' properties are found.
             NameMAzayaKoliCopy = Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)
             NoeMazayaCopy = Trim(DataGridView2.CurrentRow.Cells(1).Value.ToString)
-            Dim ee As New DataTable
+            Dim dt_khososiat As New DataTable
             ' This takes the highest code_makhfi for each employment type of the chosen benefit.
             ' No rows means nothing has been defined to copy.
-            ee = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_mazaya_khososiat as a  where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and  code_makhfi in (select max(code_makhfi) from p_av_mazaya_khososiat where  name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
-            If ee.Rows.Count < 1 Then
+            dt_khososiat = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_mazaya_khososiat as a  where name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and  code_makhfi in (select max(code_makhfi) from p_av_mazaya_khososiat where  name_mazaya=N'" & NameMAzayaKoliCopy.Replace("'", "''") & "' and a.code_estekhdam=code_estekhdam  ) ", ClsFunction.DataType.DataTable)
+            If dt_khososiat.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(MessageType.Cros, "برای مزایای انتخابی خصوصیات ثبت نشده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
