@@ -37,7 +37,6 @@ Partial Public Class F_Frm_Ev_Etelaate_Mahane2
     End Sub
 
     Private Sub t6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t6.TextChanged
-        Dim ee As New DataTable
         s_code_p = ""
         If Trim(t6.Text) <> "" Then
             ' Single quotes are doubled so the typed text stays inside the N'...' literal. The
