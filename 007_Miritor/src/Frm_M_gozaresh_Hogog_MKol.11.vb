@@ -446,27 +446,27 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         name1 = ""
         name2 = ""
         name3 = ""
-        Dim telelei_dt_A As New DataTable
+        Dim dtsam As New DataTable
         Dim tarikh As String
         tarikh = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & set_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString & "/01"
         tarikh = set_data.date_roze
         ' The first, second and third signatories whose range covers tarikh are read separately. Only
         ' the first matching row of each is used, and a missing signatory leaves an empty title
         ' and name.
-        telelei_dt_A = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'اول' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If telelei_dt_A.Rows.Count > 0 Then
-            samat1 = Trim(telelei_dt_A.Rows(0).Item(0).ToString)
-            name1 = Trim(telelei_dt_A.Rows(0).Item(1).ToString)
+        dtsam = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'اول' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dtsam.Rows.Count > 0 Then
+            samat1 = Trim(dtsam.Rows(0).Item(0).ToString)
+            name1 = Trim(dtsam.Rows(0).Item(1).ToString)
         End If
-        telelei_dt_A = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If telelei_dt_A.Rows.Count > 0 Then
-            samat2 = Trim(telelei_dt_A.Rows(0).Item(0).ToString)
-            name2 = Trim(telelei_dt_A.Rows(0).Item(1).ToString)
+        dtsam = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'دوم' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dtsam.Rows.Count > 0 Then
+            samat2 = Trim(dtsam.Rows(0).Item(0).ToString)
+            name2 = Trim(dtsam.Rows(0).Item(1).ToString)
         End If
-        telelei_dt_A = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If telelei_dt_A.Rows.Count > 0 Then
-            samat3 = Trim(telelei_dt_A.Rows(0).Item(0).ToString)
-            name3 = Trim(telelei_dt_A.Rows(0).Item(1).ToString)
+        dtsam = objDbfunctions.FunQry("select semat,name from amzakonadegan where date_as<='" & tarikh & "' and date_ta>='" & tarikh & "' and amzakonade=N'سوم' " & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dtsam.Rows.Count > 0 Then
+            samat3 = Trim(dtsam.Rows(0).Item(0).ToString)
+            name3 = Trim(dtsam.Rows(0).Item(1).ToString)
         End If
 
         rpt.SetParameterValue("samat1", samat1)
