@@ -18,7 +18,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             Exit Sub
         End If
 
-        Dim ff As String, mazaya As String = "", mazaya1 As String = "", mazaya2 As String = "", kosorat As String = "", kosorat1 As String = "", kosorat2 As String = "", taahodat As String = "", taahodat1 As String = ""
+        Dim mablag As String, mazaya As String = "", mazaya1 As String = "", mazaya2 As String = "", kosorat As String = "", kosorat1 As String = "", kosorat2 As String = "", taahodat As String = "", taahodat1 As String = ""
 
         Dim takhir As Boolean = False, bime As Boolean = False, moafiat As Boolean = False
         Dim mazaya_i As Integer = 1, kos_i As Integer = 1, tah_i As Integer = 1, V_karkard As String = ""
@@ -176,21 +176,21 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                 For y5 As Integer = 2 To DataGridView1.Columns.Count - 1
 
 
-                    ff = ""
+                    mablag = ""
                     Try
                         ' Commas are stripped before parsing. The digit-only pattern rounds away
                         ' decimals and prints nothing for zero, for example 1234567 becomes
                         ' "1,234,567" and 0 becomes "". An empty cell or text that fails to parse
                         ' gives "0".
-                        ff = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(x).Cells(y5).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
+                        mablag = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(x).Cells(y5).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
                     Catch ex As Exception
-                        ff = "0"
+                        mablag = "0"
                     End Try
                     ' Val stops at the first comma, so "1,234,567" reads as 1. The test only needs
                     ' to tell zero from non-zero, and an empty formatted zero reads as 0 and
                     ' becomes "0".
-                    If Val(ff) = 0 Then
-                        ff = "0"
+                    If Val(mablag) = 0 Then
+                        mablag = "0"
                     End If
                     If DataGridView1.Columns(y5).Visible = True Then
 
@@ -225,9 +225,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                     End If
 
                                     If row_mazaya = "" Then
-                                        row_mazaya = ff
+                                        row_mazaya = mablag
                                     Else
-                                        row_mazaya = row_mazaya & vbNewLine & ff
+                                        row_mazaya = row_mazaya & vbNewLine & mablag
                                     End If
 
                                     mazaya_i = 2
@@ -243,9 +243,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                                     End If
                                     If row_mazaya1 = "" Then
-                                        row_mazaya1 = ff
+                                        row_mazaya1 = mablag
                                     Else
-                                        row_mazaya1 = row_mazaya1 & vbNewLine & ff
+                                        row_mazaya1 = row_mazaya1 & vbNewLine & mablag
                                     End If
                                     mazaya_i = 3
 
@@ -261,9 +261,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                                     End If
                                     If row_mazaya2 = "" Then
-                                        row_mazaya2 = ff
+                                        row_mazaya2 = mablag
                                     Else
-                                        row_mazaya2 = row_mazaya2 & vbNewLine & ff
+                                        row_mazaya2 = row_mazaya2 & vbNewLine & mablag
                                     End If
                                     mazaya_i = 1
 
@@ -271,9 +271,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                 End If
                             Else
                                 If h_mashmol_ezafeKari = "" Then
-                                    h_mashmol_ezafeKari = ff
+                                    h_mashmol_ezafeKari = mablag
                                 Else
-                                    h_mashmol_ezafeKari = h_mashmol_ezafeKari & vbNewLine & ff
+                                    h_mashmol_ezafeKari = h_mashmol_ezafeKari & vbNewLine & mablag
                                 End If
 
                             End If
@@ -295,9 +295,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                     End If
 
                                     If row_kosorat = "" Then
-                                        row_kosorat = ff
+                                        row_kosorat = mablag
                                     Else
-                                        row_kosorat = row_kosorat & vbNewLine & ff
+                                        row_kosorat = row_kosorat & vbNewLine & mablag
                                     End If
 
                                     kos_i = 2
@@ -313,9 +313,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                     End If
 
                                     If row_kosorat1 = "" Then
-                                        row_kosorat1 = ff
+                                        row_kosorat1 = mablag
                                     Else
-                                        row_kosorat1 = row_kosorat1 & vbNewLine & ff
+                                        row_kosorat1 = row_kosorat1 & vbNewLine & mablag
                                     End If
 
                                     kos_i = 3
@@ -330,9 +330,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                     End If
 
                                     If row_kosorat2 = "" Then
-                                        row_kosorat2 = ff
+                                        row_kosorat2 = mablag
                                     Else
-                                        row_kosorat2 = row_kosorat2 & vbNewLine & ff
+                                        row_kosorat2 = row_kosorat2 & vbNewLine & mablag
                                     End If
 
                                     kos_i = 1
@@ -353,9 +353,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                 End If
 
                                 If row_taahodat = "" Then
-                                    row_taahodat = ff
+                                    row_taahodat = mablag
                                 Else
-                                    row_taahodat = row_taahodat & vbNewLine & ff
+                                    row_taahodat = row_taahodat & vbNewLine & mablag
                                 End If
                                 tah_i = 2
                             ElseIf tah_i = 2 Then
@@ -370,9 +370,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                                 End If
 
                                 If row_taahodat1 = "" Then
-                                    row_taahodat1 = ff
+                                    row_taahodat1 = mablag
                                 Else
-                                    row_taahodat1 = row_taahodat1 & vbNewLine & ff
+                                    row_taahodat1 = row_taahodat1 & vbNewLine & mablag
                                 End If
                                 tah_i = 1
                             End If
@@ -386,9 +386,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     ' totals always come ahead of the insured and taxable amounts.
                     If Trim(DataGridView1.Columns(y5).Name) = "sum_mazaya" Or Trim(DataGridView1.Columns(y5).Name) = "sum_kosorat" Or Trim(DataGridView1.Columns(y5).Name) = "sum_tahodatt" Or Trim(DataGridView1.Columns(y5).Name) = "sum_daryafti" Then
                         If row_kol = "" Then
-                            row_kol = ff
+                            row_kol = mablag
                         Else
-                            row_kol = row_kol & vbNewLine & ff
+                            row_kol = row_kol & vbNewLine & mablag
                         End If
 
                     End If
@@ -398,31 +398,31 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                 ' A second pass over the columns adds the visible insured, retirement-insured and
                 ' taxable amounts after the totals, in grid column order.
                 For y As Integer = 2 To DataGridView1.Columns.Count - 1
-                    ff = ""
+                    mablag = ""
                     Try
-                        ff = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(x).Cells(y).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
+                        mablag = Format(Val(CDec(Replace(Trim(DataGridView1.Rows(x).Cells(y).Value.ToString), ",", ""))), "###,###,###,###,###,###,###,###")
                     Catch ex As Exception
-                        ff = "0"
+                        mablag = "0"
                     End Try
-                    If Val(ff) = 0 Then
-                        ff = "0"
+                    If Val(mablag) = 0 Then
+                        mablag = "0"
                     End If
                     If DataGridView1.Columns(y).Visible = True Then
                         If Trim(DataGridView1.Columns(y).Name) = "bime_mashmol" Then
 
                             If row_kol = "" Then
-                                row_kol = ff
+                                row_kol = mablag
                             Else
-                                row_kol = row_kol & vbNewLine & ff
+                                row_kol = row_kol & vbNewLine & mablag
                             End If
                             takhir = True
                         End If
                         If Trim(DataGridView1.Columns(y).Name) = "bime_mashmol_baznashastagi" Then
 
                             If row_kol = "" Then
-                                row_kol = ff
+                                row_kol = mablag
                             Else
-                                row_kol = row_kol & vbNewLine & ff
+                                row_kol = row_kol & vbNewLine & mablag
                             End If
                             ' Once the retirement column is seen visible on any row the flag stays
                             ' True, and it is passed to the report as bimebazneshategi.
@@ -431,9 +431,9 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                         If Trim(DataGridView1.Columns(y).Name) = "maliat_mashmol" Then
 
                             If row_kol = "" Then
-                                row_kol = ff
+                                row_kol = mablag
                             Else
-                                row_kol = row_kol & vbNewLine & ff
+                                row_kol = row_kol & vbNewLine & mablag
                             End If
                             moafiat = True
                         End If
