@@ -189,19 +189,19 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             End If
         Next
         '---------------------------------------------------------------------------------------------'
-        Dim iii As Integer = 0
+        Dim tedad_satr As Integer = 0
         If dd.Rows.Count > 0 Then
-            iii = dd.Rows.Count
+            tedad_satr = dd.Rows.Count
         End If
-        If dd1.Rows.Count > iii Then
-            iii = dd1.Rows.Count
+        If dd1.Rows.Count > tedad_satr Then
+            tedad_satr = dd1.Rows.Count
         End If
-        If dd2.Rows.Count > iii Then
-            iii = dd2.Rows.Count
+        If dd2.Rows.Count > tedad_satr Then
+            tedad_satr = dd2.Rows.Count
         End If
         '------------------------------------------------------------------'
-        If iii > 0 Then
-            For i As Integer = 0 To iii - 1
+        If tedad_satr > 0 Then
+            For i As Integer = 0 To tedad_satr - 1
                 ' Blank rows are made first so the three lists can sit side by side, each filling
                 ' its own column pair from the top. Shorter lists leave empty cells below them.
                 DataSet_mandeh.Tables("fish_hogog").Rows.Add("", "", "", 0, "", 0)
