@@ -285,14 +285,14 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             rp.SetParameterValue("tarikh", tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
         End If
         rp.SetParameterValue("mablag_pardakhty", mablag_gozaresh)
-        Dim tt As New DataTable
+        Dim dt_hesab As New DataTable
         ' The account is the personal one with the latest execution date on or before the first
         ' day of the selected month. The month is zero-padded to two digits in this string.
-        tt = FishTable(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p",
+        dt_hesab = FishTable(" select shomare_hesab from p_ep_bank_show where   NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy   and tarikh_ejra in ( select max(tarikh_ejra) from p_ep_bank_show where  NoeHesab=N'حساب شخص'  and   tarikh_ejra<=@tarikh and code_p=@code_p  and code_a=@code_a  and code_sh=@code_sh and code_b=@code_b and code_da=@code_da and code_dy=@code_dy  )and code_p=@code_p",
             "@tarikh", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01",
             "@code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         Dim shomarhesab As String = ""
-        If tt.Rows.Count > 0 Then shomarhesab = Trim(tt.Rows(0).Item(0).ToString)
+        If dt_hesab.Rows.Count > 0 Then shomarhesab = Trim(dt_hesab.Rows(0).Item(0).ToString)
 
         Dim moshtarak As String = ""
         Try
