@@ -535,9 +535,9 @@ out:
         set_data_mali_shardari()
         ' A new Form_Tanzimat1 is built on each opening rather than reusing a default instance, so
         ' nothing carries over between openings.
-        Dim ff As New Form_Tanzimat1
-        ff.ShowDialog()
-        ff.Dispose()
+        Dim frm_tanzimat As New Form_Tanzimat1
+        frm_tanzimat.ShowDialog()
+        frm_tanzimat.Dispose()
 
     End Sub
 
