@@ -69,7 +69,7 @@ Public Class G_Frm_M_ListBime1ali
                                   " and code_dy='" & set_data.code_dy & "'  " _
                                   , ClsFunction.DataType.DataTable)
             Dim dt As New DataTable
-            Dim qq As String = "select DISTINCT code_p,olaviat,1 from " & _
+            Dim qry As String = "select DISTINCT code_p,olaviat,1 from " & _
                     "    p_M_Mohasebe_HogogShowKoliFuShow   as a where magdar>0 and " & _
                     "  sal_jari='" & Me.t1.Text.Trim & "'" & _
                     " and mah_jari='" & G_Frm_M_gozaresh_Hogog_M0A.set_mah(Me.c1.SelectedIndex + 1).ToString & "' " & _
@@ -79,7 +79,7 @@ Public Class G_Frm_M_ListBime1ali
                                 " and code_da='" & set_data.code_da & "'" & _
                                 " and code_dy='" & set_data.code_dy & "' " & _
                     "    and(name_amalkar=N'بیمه خدمات درمانی سهم کارمند' or name_amalkar=N'بیمه خدمات درمانی سهم کار فرما')  "
-            dt = objDbfunctions.FunQry(qq, ClsFunction.DataType.DataTable)
+            dt = objDbfunctions.FunQry(qry, ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
                     Dim dtshcontrakt As New DataTable
