@@ -76,15 +76,15 @@ Partial Public Class G_Frm_M_ListBime2
                 Exit Sub
             End If
 
-            Dim ooo As String = ""
+            Dim shart_kargah As String = ""
             If TextboxX_fensaroAll1.Text.Trim <> "" Then
 
-                ooo = " and code_kargah='" & code_karkah & "' "
+                shart_kargah = " and code_kargah='" & code_karkah & "' "
 
             End If
 
             Dim dtshkargah As New DataTable
-            dtshkargah = objDbfunctions.FunQry("SELECT top(1) shomare_kargah,name_kargah,radif_peyman,name_karfarma,address,nerkhe_hage_bime,name_shobe from p_kargah_show where geyre_faal<>'1'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & ooo & _
+            dtshkargah = objDbfunctions.FunQry("SELECT top(1) shomare_kargah,name_kargah,radif_peyman,name_karfarma,address,nerkhe_hage_bime,name_shobe from p_kargah_show where geyre_faal<>'1'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & shart_kargah & _
             "  order by code_kargah  DESC ", ClsFunction.DataType.DataTable)
 
             If dtshkargah.Rows.Count < 1 Then
