@@ -465,27 +465,27 @@ Partial Public Class G_Frm_M_ListBime2
 
         Next s
 
-        Dim gg As New ListBime2
+        Dim rep As New ListBime2
 
-        gg.SetParameterValue("NameShobe", name_shobe)
-        gg.SetParameterValue("karfarma", NameKarfarma)
-        gg.SetParameterValue("shkarkah", ShKarkah)
-        gg.SetParameterValue("mah", G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString)
-        gg.SetParameterValue("sal", t1.Text.Trim)
+        rep.SetParameterValue("NameShobe", name_shobe)
+        rep.SetParameterValue("karfarma", NameKarfarma)
+        rep.SetParameterValue("shkarkah", ShKarkah)
+        rep.SetParameterValue("mah", G_Frm_M_gozaresh_Hogog_M0A.set_mah(c1.SelectedIndex + 1).ToString)
+        rep.SetParameterValue("sal", t1.Text.Trim)
 
 
         SbimeKarfarma = Math.Round(s11 * 20 / 100)
-        gg.SetParameterValue("bimekarfarma", SbimeKarfarma)
+        rep.SetParameterValue("bimekarfarma", SbimeKarfarma)
 
-        gg.SetParameterValue("tadatadmard", tadatadmard)
-        gg.SetParameterValue("tadadzan", tadadzan)
-        gg.SetParameterValue("jammazamazamashmolbadastmozd", jammazamazamashmolbadastmozd)
+        rep.SetParameterValue("tadatadmard", tadatadmard)
+        rep.SetParameterValue("tadadzan", tadadzan)
+        rep.SetParameterValue("jammazamazamashmolbadastmozd", jammazamazamashmolbadastmozd)
 
-        gg.SetParameterValue("bimebikari", Sbimebikari)
-        gg.SetParameterValue("bimakarkar", s1)
-        gg.SetParameterValue("BimeKol", SbimeKarfarma + s1 + Sbimebikari)
+        rep.SetParameterValue("bimebikari", Sbimebikari)
+        rep.SetParameterValue("bimakarkar", s1)
+        rep.SetParameterValue("BimeKol", SbimeKarfarma + s1 + Sbimebikari)
 
-        Form_gozaresh.CrystalReportViewer1.ReportSource = gg
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
     End Sub
 End Class
