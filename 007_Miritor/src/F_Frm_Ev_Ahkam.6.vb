@@ -305,77 +305,77 @@ Partial Public Class F_Frm_Ev_Ahkam
 
         '------------------------------------------------------------------------------------------------------------------------NOEKAR
         If Noeshkhd = 1 And NoeKar = 0 Then
-            Dim v As New rep_hokmA
-            rep_set.seting(v)
-            v.SetParameterValue("TedadFarzand", TedadFrzand)
-            v.SetParameterValue("samat1", SematSevom)
-            v.SetParameterValue("name1", NameSevom)
-            v.SetParameterValue("samat2", SematDovom)
-            v.SetParameterValue("name2", NameDovom)
-            v.SetParameterValue("samat3", SematPanjom)
-            v.SetParameterValue("name3", NamePanjom)
+            Dim rep As New rep_hokmA
+            rep_set.seting(rep)
+            rep.SetParameterValue("TedadFarzand", TedadFrzand)
+            rep.SetParameterValue("samat1", SematSevom)
+            rep.SetParameterValue("name1", NameSevom)
+            rep.SetParameterValue("samat2", SematDovom)
+            rep.SetParameterValue("name2", NameDovom)
+            rep.SetParameterValue("samat3", SematPanjom)
+            rep.SetParameterValue("name3", NamePanjom)
             dt_parametr = objDbfunctions.FunQry("select name_a from astan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_sh from shahrastan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'  ", DataType.DataTable)
-            v.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_b from bakhsh where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'   and  code_b='" & SqlLiteral(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
-            v.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
-            v.SetParameterValue("name_madrak", NameMadrak)
-            v.SetParameterValue("name_reshte", NameReshte)
-            v.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
-            v.SetParameterValue("p1", p1)
-            v.SetParameterValue("p2", p2)
-            v.SetParameterValue("p3", p3)
-            v.SetParameterValue("p4", p4)
-            v.SetParameterValue("p5", p5)
-            v.SetParameterValue("p6", p6)
-            v.SetParameterValue("p7", p7)
-            v.SetParameterValue("p8", p8)
-            v.SetParameterValue("p9", p9)
-            v.SetParameterValue("p10", p10)
-            v.SetParameterValue("shb", ShomarehShB)
-            v.SetParameterValue("dateb", DateShB)
+            rep.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
+            rep.SetParameterValue("name_madrak", NameMadrak)
+            rep.SetParameterValue("name_reshte", NameReshte)
+            rep.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
+            rep.SetParameterValue("p1", p1)
+            rep.SetParameterValue("p2", p2)
+            rep.SetParameterValue("p3", p3)
+            rep.SetParameterValue("p4", p4)
+            rep.SetParameterValue("p5", p5)
+            rep.SetParameterValue("p6", p6)
+            rep.SetParameterValue("p7", p7)
+            rep.SetParameterValue("p8", p8)
+            rep.SetParameterValue("p9", p9)
+            rep.SetParameterValue("p10", p10)
+            rep.SetParameterValue("shb", ShomarehShB)
+            rep.SetParameterValue("dateb", DateShB)
             Try
 
-                v.SetParameterValue("NoeK", NoeKarMatn)
+                rep.SetParameterValue("NoeK", NoeKarMatn)
             Catch ex As Exception
 
             End Try
             Try
-                v.SetParameterValue("p11", p11)
+                rep.SetParameterValue("p11", p11)
             Catch ex As Exception
 
             End Try
-            v.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
+            rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
             If NoeEsar > 0 And Not Noeshkhd = 1 Then
-                v.SetParameterValue("mahb", "قرارداد دائمی")
+                rep.SetParameterValue("mahb", "قرارداد دائمی")
             Else
 
                 If code_a = "03" Then
 
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
 
                 Else
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
                 End If
@@ -385,172 +385,172 @@ Partial Public Class F_Frm_Ev_Ahkam
 
 
 
-            v.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
-            v.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
-            Form_gozaresh.CrystalReportViewer1.ReportSource = v
+            rep.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
+            rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
+            Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            v.Close()
-            v.Dispose()
+            rep.Close()
+            rep.Dispose()
         End If
         If Noeshkhd = 1 And Not NoeKar = 0 Then
-            Dim v As New rep_hokmB
-            rep_set.seting(v)
-            v.SetParameterValue("TedadFarzand", TedadFrzand)
-            v.SetParameterValue("samat1", SematSevom)
-            v.SetParameterValue("name1", NameSevom)
-            v.SetParameterValue("samat2", SematDovom)
-            v.SetParameterValue("name2", NameDovom)
-            v.SetParameterValue("samat3", SematPanjom)
-            v.SetParameterValue("name3", NamePanjom)
+            Dim rep As New rep_hokmB
+            rep_set.seting(rep)
+            rep.SetParameterValue("TedadFarzand", TedadFrzand)
+            rep.SetParameterValue("samat1", SematSevom)
+            rep.SetParameterValue("name1", NameSevom)
+            rep.SetParameterValue("samat2", SematDovom)
+            rep.SetParameterValue("name2", NameDovom)
+            rep.SetParameterValue("samat3", SematPanjom)
+            rep.SetParameterValue("name3", NamePanjom)
             dt_parametr = objDbfunctions.FunQry("select name_a from astan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_sh from shahrastan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'  ", DataType.DataTable)
-            v.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_b from bakhsh where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'   and  code_b='" & SqlLiteral(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
-            v.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
-            v.SetParameterValue("name_madrak", NameMadrak)
-            v.SetParameterValue("name_reshte", NameReshte)
-            v.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
-            v.SetParameterValue("p1", p1)
-            v.SetParameterValue("p2", p2)
-            v.SetParameterValue("p3", p3)
-            v.SetParameterValue("p4", p4)
-            v.SetParameterValue("p5", p5)
-            v.SetParameterValue("p6", p6)
-            v.SetParameterValue("p7", p7)
-            v.SetParameterValue("p8", p8)
-            v.SetParameterValue("p9", p9)
-            v.SetParameterValue("p10", p10)
+            rep.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
+            rep.SetParameterValue("name_madrak", NameMadrak)
+            rep.SetParameterValue("name_reshte", NameReshte)
+            rep.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
+            rep.SetParameterValue("p1", p1)
+            rep.SetParameterValue("p2", p2)
+            rep.SetParameterValue("p3", p3)
+            rep.SetParameterValue("p4", p4)
+            rep.SetParameterValue("p5", p5)
+            rep.SetParameterValue("p6", p6)
+            rep.SetParameterValue("p7", p7)
+            rep.SetParameterValue("p8", p8)
+            rep.SetParameterValue("p9", p9)
+            rep.SetParameterValue("p10", p10)
             Try
-                v.SetParameterValue("p11", p11)
+                rep.SetParameterValue("p11", p11)
             Catch ex As Exception
 
             End Try
             Try
 
-                v.SetParameterValue("NoeK", NoeKarMatn)
+                rep.SetParameterValue("NoeK", NoeKarMatn)
             Catch ex As Exception
 
             End Try
-            v.SetParameterValue("shb", ShomarehShB)
-            v.SetParameterValue("dateb", DateShB)
-            v.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
+            rep.SetParameterValue("shb", ShomarehShB)
+            rep.SetParameterValue("dateb", DateShB)
+            rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
             If NoeEsar > 0 And Not Noeshkhd = 1 Then
-                v.SetParameterValue("mahb", "قرارداد دائمی")
+                rep.SetParameterValue("mahb", "قرارداد دائمی")
             Else
 
                 If code_a = "03" Then
 
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
 
                 Else
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
                 End If
 
 
             End If
-            v.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
-            v.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
-            Form_gozaresh.CrystalReportViewer1.ReportSource = v
+            rep.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
+            rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
+            Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            v.Close()
-            v.Dispose()
+            rep.Close()
+            rep.Dispose()
         End If
         If (Noeshkhd = 3 Or Noeshkhd = 4) And TedadDeh > 1 Then
-            Dim v As New rep_hokmD
-            rep_set.seting(v)
-            v.SetParameterValue("TedadFarzand", TedadFrzand)
-            v.SetParameterValue("samat1", SematSevom)
-            v.SetParameterValue("name1", NameSevom)
-            v.SetParameterValue("samat2", SematDovom)
-            v.SetParameterValue("name2", NameDovom)
-            v.SetParameterValue("samat3", SematPanjom)
-            v.SetParameterValue("name3", NamePanjom)
+            Dim rep As New rep_hokmD
+            rep_set.seting(rep)
+            rep.SetParameterValue("TedadFarzand", TedadFrzand)
+            rep.SetParameterValue("samat1", SematSevom)
+            rep.SetParameterValue("name1", NameSevom)
+            rep.SetParameterValue("samat2", SematDovom)
+            rep.SetParameterValue("name2", NameDovom)
+            rep.SetParameterValue("samat3", SematPanjom)
+            rep.SetParameterValue("name3", NamePanjom)
             dt_parametr = objDbfunctions.FunQry("select name_a from astan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_sh from shahrastan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'  ", DataType.DataTable)
-            v.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
             dt_parametr = objDbfunctions.FunQry("select name_b from bakhsh where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'   and  code_b='" & SqlLiteral(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "' ", DataType.DataTable)
-            v.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
-            v.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
-            v.SetParameterValue("name_madrak", NameMadrak)
-            v.SetParameterValue("name_reshte", NameReshte)
-            v.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
-            v.SetParameterValue("p1", p1)
-            v.SetParameterValue("p2", p2)
-            v.SetParameterValue("p3", p3)
-            v.SetParameterValue("p4", p4)
-            v.SetParameterValue("p5", p5)
-            v.SetParameterValue("p6", p6)
-            v.SetParameterValue("p7", p7)
-            v.SetParameterValue("p8", p8)
-            v.SetParameterValue("p9", p9)
-            v.SetParameterValue("p10", p10)
-            v.SetParameterValue("shb", ShomarehShB)
-            v.SetParameterValue("dateb", DateShB)
+            rep.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
+            rep.SetParameterValue("name_madrak", NameMadrak)
+            rep.SetParameterValue("name_reshte", NameReshte)
+            rep.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
+            rep.SetParameterValue("p1", p1)
+            rep.SetParameterValue("p2", p2)
+            rep.SetParameterValue("p3", p3)
+            rep.SetParameterValue("p4", p4)
+            rep.SetParameterValue("p5", p5)
+            rep.SetParameterValue("p6", p6)
+            rep.SetParameterValue("p7", p7)
+            rep.SetParameterValue("p8", p8)
+            rep.SetParameterValue("p9", p9)
+            rep.SetParameterValue("p10", p10)
+            rep.SetParameterValue("shb", ShomarehShB)
+            rep.SetParameterValue("dateb", DateShB)
             Try
-                v.SetParameterValue("p11", p11)
+                rep.SetParameterValue("p11", p11)
             Catch ex As Exception
 
             End Try
             Try
 
-                v.SetParameterValue("NoeK", NoeKarMatn)
+                rep.SetParameterValue("NoeK", NoeKarMatn)
             Catch ex As Exception
 
             End Try
-            v.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
+            rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
             If NoeEsar > 0 And Not Noeshkhd = 1 Then
-                v.SetParameterValue("mahb", "قرارداد دائمی")
+                rep.SetParameterValue("mahb", "قرارداد دائمی")
             Else
 
                 If code_a = "03" Then
 
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
 
                 Else
 
                     If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                        v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
+                        rep.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                     Else
 
                         If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                         Else
-                            v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                            rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                         End If
                     End If
                 End If
@@ -558,87 +558,87 @@ Partial Public Class F_Frm_Ev_Ahkam
 
             End If
 
-            v.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
-            v.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
-            Form_gozaresh.CrystalReportViewer1.ReportSource = v
+            rep.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
+            rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
+            Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            v.Close()
-            v.Dispose()
+            rep.Close()
+            rep.Dispose()
         Else
 
             If (Not Noeshkhd = 1 And Not Noeshkhd = 3 And NoeKar = 0) Or (Noeshkhd = 3 And TedadDeh < 2) Then
-                Dim v As New rep_hokmC
-                rep_set.seting(v)
-                v.SetParameterValue("TedadFarzand", TedadFrzand)
-                v.SetParameterValue("samat1", SematSevom)
-                v.SetParameterValue("name1", NameSevom)
-                v.SetParameterValue("samat2", SematDovom)
-                v.SetParameterValue("name2", NameDovom)
-                v.SetParameterValue("samat3", SematPanjom)
-                v.SetParameterValue("name3", NamePanjom)
+                Dim rep As New rep_hokmC
+                rep_set.seting(rep)
+                rep.SetParameterValue("TedadFarzand", TedadFrzand)
+                rep.SetParameterValue("samat1", SematSevom)
+                rep.SetParameterValue("name1", NameSevom)
+                rep.SetParameterValue("samat2", SematDovom)
+                rep.SetParameterValue("name2", NameDovom)
+                rep.SetParameterValue("samat3", SematPanjom)
+                rep.SetParameterValue("name3", NamePanjom)
                 dt_parametr = objDbfunctions.FunQry("select name_a from astan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' ", DataType.DataTable)
-                v.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
+                rep.SetParameterValue("namea", dt_parametr.Rows(0).Item(0).ToString.Trim)
                 dt_parametr = objDbfunctions.FunQry("select name_sh from shahrastan where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'  ", DataType.DataTable)
-                v.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
+                rep.SetParameterValue("namesh", dt_parametr.Rows(0).Item(0).ToString.Trim)
                 dt_parametr = objDbfunctions.FunQry("select name_b from bakhsh where code_a='" & SqlLiteral(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and  code_sh='" & SqlLiteral(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "'   and  code_b='" & SqlLiteral(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "' ", DataType.DataTable)
-                v.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
-                v.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
-                v.SetParameterValue("name_madrak", NameMadrak)
-                v.SetParameterValue("name_reshte", NameReshte)
-                v.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
-                v.SetParameterValue("p1", p1)
-                v.SetParameterValue("p2", p2)
-                v.SetParameterValue("p3", p3)
-                v.SetParameterValue("p4", p4)
-                v.SetParameterValue("p5", p5)
-                v.SetParameterValue("p6", p6)
-                v.SetParameterValue("p7", p7)
-                v.SetParameterValue("p8", p8)
-                v.SetParameterValue("p9", p9)
-                v.SetParameterValue("p10", p10)
+                rep.SetParameterValue("nameb", dt_parametr.Rows(0).Item(0).ToString.Trim)
+                rep.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
+                rep.SetParameterValue("name_madrak", NameMadrak)
+                rep.SetParameterValue("name_reshte", NameReshte)
+                rep.SetParameterValue("vazhiet_nazam", VazeyatMostamerEp)
+                rep.SetParameterValue("p1", p1)
+                rep.SetParameterValue("p2", p2)
+                rep.SetParameterValue("p3", p3)
+                rep.SetParameterValue("p4", p4)
+                rep.SetParameterValue("p5", p5)
+                rep.SetParameterValue("p6", p6)
+                rep.SetParameterValue("p7", p7)
+                rep.SetParameterValue("p8", p8)
+                rep.SetParameterValue("p9", p9)
+                rep.SetParameterValue("p10", p10)
                 Try
-                    v.SetParameterValue("p11", p11)
+                    rep.SetParameterValue("p11", p11)
                 Catch ex As Exception
 
                 End Try
                 Try
 
-                    v.SetParameterValue("NoeK", NoeKarMatn)
+                    rep.SetParameterValue("NoeK", NoeKarMatn)
                 Catch ex As Exception
 
                 End Try
-                v.SetParameterValue("shb", ShomarehShB)
-                v.SetParameterValue("dateb", DateShB)
-                v.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
+                rep.SetParameterValue("shb", ShomarehShB)
+                rep.SetParameterValue("dateb", DateShB)
+                rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
                 If NoeEsar > 0 And Not Noeshkhd = 1 Then
-                    v.SetParameterValue("mahb", "قرارداد دائمی")
+                    rep.SetParameterValue("mahb", "قرارداد دائمی")
                 Else
 
                     If code_a = "03" Then
 
 
                         If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                            v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
+                            rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & dt_ejra.Rows(0).Item(2).ToString.Trim)
                         Else
 
                             If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                                v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                                rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                             Else
-                                v.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                                rep.SetParameterValue("mahb", " - یا زمان عزل قانونی" & Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                             End If
                         End If
 
                     Else
 
                         If dt_ejra.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dt_ejra.Rows(0).Item(2).ToString.Trim)) = True Then
-                            v.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
+                            rep.SetParameterValue("mahb", dt_ejra.Rows(0).Item(2).ToString.Trim)
                         Else
 
                             If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) = True Then
-                                v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                                rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                             Else
-                                v.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                                rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                             End If
                         End If
                     End If
@@ -646,13 +646,13 @@ Partial Public Class F_Frm_Ev_Ahkam
 
                 End If
 
-                v.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
-                v.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
-                Form_gozaresh.CrystalReportViewer1.ReportSource = v
+                rep.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
+                rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
+                Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
                 Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-                v.Close()
-                v.Dispose()
+                rep.Close()
+                rep.Dispose()
             End If
 
         End If
