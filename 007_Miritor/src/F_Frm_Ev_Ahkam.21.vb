@@ -366,71 +366,71 @@ Partial Public Class F_Frm_Ev_Ahkam
         End If
 
         If codeEstekhdamM = 3 Then
-            Dim ab As New rep_hokmF1
+            Dim rep As New rep_hokmF1
 
-            rep_set.seting(ab)
-            ab.SetParameterValue("name_shogl", lNo1)
+            rep_set.seting(rep)
+            rep.SetParameterValue("name_shogl", lNo1)
 
-            ab.SetParameterValue("TedadFarzand", tababay_bime)
-            ab.SetParameterValue("samat1", samat1)
-            ab.SetParameterValue("name1", p1)
-            ab.SetParameterValue("samat2", samat2)
-            ab.SetParameterValue("name2", p2)
-            ab.SetParameterValue("samat3", samat3)
-            ab.SetParameterValue("name3", p3)
+            rep.SetParameterValue("TedadFarzand", tababay_bime)
+            rep.SetParameterValue("samat1", samat1)
+            rep.SetParameterValue("name1", p1)
+            rep.SetParameterValue("samat2", samat2)
+            rep.SetParameterValue("name2", p2)
+            rep.SetParameterValue("samat3", samat3)
+            rep.SetParameterValue("name3", p3)
             dt15 = objDbfunctions.FunQry("select name_a from astan where code_a='" & DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim & "' ", ClsFunction.DataType.DataTable)
-            ab.SetParameterValue("namea", dt15.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namea", dt15.Rows(0).Item(0).ToString.Trim)
 
             dt15 = objDbfunctions.FunQry("select name_sh from shahrastan where code_a='" & DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim & "' and  code_sh='" & DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim & "'  ", ClsFunction.DataType.DataTable)
-            ab.SetParameterValue("namesh", dt15.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namesh", dt15.Rows(0).Item(0).ToString.Trim)
 
             dt15 = objDbfunctions.FunQry("select name_b from bakhsh where code_a='" & DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim & "' and  code_sh='" & DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim & "'   and  code_b='" & DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim & "' ", ClsFunction.DataType.DataTable)
-            ab.SetParameterValue("nameb", dt15.Rows(0).Item(0).ToString.Trim)
-            ab.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
-            ab.SetParameterValue("name_madrak", madrak)
-            ab.SetParameterValue("name_reshte", reshtea)
-            ab.SetParameterValue("vazhiet_nazam", vnazam)
-            ab.SetParameterValue("p1", mp1)
-            ab.SetParameterValue("p2", mp2)
-            ab.SetParameterValue("p3", mp3)
-            ab.SetParameterValue("p4", mp4)
-            ab.SetParameterValue("p5", mp5)
-            ab.SetParameterValue("p6", mp6)
-            ab.SetParameterValue("p7", mp7)
-            ab.SetParameterValue("p8", mp8)
-            ab.SetParameterValue("p9", mp9)
-            ab.SetParameterValue("p10", mp10)
-            ab.SetParameterValue("p11", pberkat)
-            ab.SetParameterValue("shb", shv)
+            rep.SetParameterValue("nameb", dt15.Rows(0).Item(0).ToString.Trim)
+            rep.SetParameterValue("namedy", DataGridView1.CurrentRow.Cells(0).Value.ToString.Trim)
+            rep.SetParameterValue("name_madrak", madrak)
+            rep.SetParameterValue("name_reshte", reshtea)
+            rep.SetParameterValue("vazhiet_nazam", vnazam)
+            rep.SetParameterValue("p1", mp1)
+            rep.SetParameterValue("p2", mp2)
+            rep.SetParameterValue("p3", mp3)
+            rep.SetParameterValue("p4", mp4)
+            rep.SetParameterValue("p5", mp5)
+            rep.SetParameterValue("p6", mp6)
+            rep.SetParameterValue("p7", mp7)
+            rep.SetParameterValue("p8", mp8)
+            rep.SetParameterValue("p9", mp9)
+            rep.SetParameterValue("p10", mp10)
+            rep.SetParameterValue("p11", pberkat)
+            rep.SetParameterValue("shb", shv)
             Try
-                ab.SetParameterValue("NoeK", NoeK)
+                rep.SetParameterValue("NoeK", NoeK)
             Catch ex As Exception
 
             End Try
 
 
-            ab.SetParameterValue("dateb", tarb)
-            ab.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
+            rep.SetParameterValue("dateb", tarb)
+            rep.SetParameterValue("maha", DataGridView2.CurrentRow.Cells(3).Value.ToString.Trim)
             If dthokm.Rows.Count > 0 AndAlso IsDate(shamsi_to_miliadi.tabdil(dthokm.Rows(0).Item(2).ToString.Trim)) Then
-                ab.SetParameterValue("mahb", dthokm.Rows(0).Item(2).ToString.Trim)
+                rep.SetParameterValue("mahb", dthokm.Rows(0).Item(2).ToString.Trim)
             Else
                 If IsDate(shamsi_to_miliadi.tabdil(Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")) Then
-                    ab.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
+                    rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/30")
                 Else
-                    ab.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
+                    rep.SetParameterValue("mahb", Mid(DataGridView2.CurrentRow.Cells(2).Value.ToString, 1, 4) & "/12/29")
                 End If
             End If
 
-            ab.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
+            rep.SetParameterValue("DateEjra", DataGridView2.CurrentRow.Cells(3).Value.ToString)
 
 
-            ab.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
+            rep.RecordSelectionFormula = "{p_Ev_Ahkam_Moshakhasat_show.code_p}='" & code_ph & "' and {p_Ev_Ahkam_Moshakhasat_show.sh_hokm}='" & code_Sh & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_a}='" & Trim(DataGridView1.CurrentRow.Cells(9).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_sh}='" & Trim(DataGridView1.CurrentRow.Cells(10).Value.ToString.Trim) & "' and {p_Ev_Ahkam_Moshakhasat_show.code_b}='" & Trim(DataGridView1.CurrentRow.Cells(11).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_da}='" & Trim(DataGridView1.CurrentRow.Cells(12).Value.ToString.Trim) & "'  and {p_Ev_Ahkam_Moshakhasat_show.code_dy}='" & Trim(DataGridView1.CurrentRow.Cells(13).Value.ToString.Trim) & "'    "
 
-            Form_gozaresh.CrystalReportViewer1.ReportSource = ab
+            Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
             Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-            ab.Close()
-            ab.Dispose()
+            rep.Close()
+            rep.Dispose()
 
         End If
 
