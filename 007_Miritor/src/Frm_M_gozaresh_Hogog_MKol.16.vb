@@ -27,36 +27,36 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     Next
 
 
-                    Dim backup As New rep_fish_hogogHame2
-                    rep_set.seting(backup)
+                    Dim rep As New rep_fish_hogogHame2
+                    rep_set.seting(rep)
                     ' The data source is bound only after the loop, so the report gets the table
                     ' as the per-row calls left it.
-                    backup.SetDataSource(dshame)
-                    backup.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+                    rep.SetDataSource(dshame)
+                    rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
                     ' SelectedIndex is zero-based, so 1 is added before calling set_name_mah.
                     ' Index 0 passes 1.
-                    backup.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
+                    rep.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
 
-                    backup.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+                    rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
                     ' When NoeMali is 3, the employer is built from TDeh. Otherwise it is
                     ' name_shercat.
                     If set_narmafzar.NoeMali() = 3 Then
-                        backup.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+                        rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
                     Else
-                        backup.SetParameterValue("shercat", Trim(set_data.name_shercat))
+                        rep.SetParameterValue("shercat", Trim(set_data.name_shercat))
                     End If
 
                     ' Checking CheckBx2 leaves the date blank. Otherwise dRemoteDate is passed
                     ' through MiladiToShamsi.tabdil.
                     If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
-                        backup.SetParameterValue("tarikh", "")
+                        rep.SetParameterValue("tarikh", "")
                     Else
 
-                        backup.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+                        rep.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
                     End If
                     ' The amount is 0 on the all-staff slip, and the amount in words is built from
                     ' 0 as well.
-                    backup.SetParameterValue("mablag_pardakhty", 0)
+                    rep.SetParameterValue("mablag_pardakhty", 0)
                     Dim shara As String = ""
 
                     Dim Mablag_ba_horof As String = ""
@@ -68,42 +68,42 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                     End Try
 
-                    backup.SetParameterValue("mablag_pardakhty_ba_horof", Mablag_ba_horof)
+                    rep.SetParameterValue("mablag_pardakhty_ba_horof", Mablag_ba_horof)
                     ' An exact match on this employer name gives the short note with only the
                     ' account number. shara is never assigned in this method.
                     If set_data.name_shercat = "شهرداری dradato" Then
-                        backup.SetParameterValue("sharh", " شماره حساب " & shara)
+                        rep.SetParameterValue("sharh", " شماره حساب " & shara)
                     Else
-                        backup.SetParameterValue("sharh", "مبلغ " & Mablag_ba_horof & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shara & " واریز شد")
+                        rep.SetParameterValue("sharh", "مبلغ " & Mablag_ba_horof & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shara & " واریز شد")
                     End If
 
                     ' Each report parameter gets a value, even an empty one, so Crystal Reports
                     ' does not prompt for it.
-                    backup.SetParameterValue("code_p", "")
-                    backup.SetParameterValue("name_p", "")
+                    rep.SetParameterValue("code_p", "")
+                    rep.SetParameterValue("name_p", "")
 
                     If G_Frm_M_gozaresh_Hogog01a.CheckBx1.Checked = True Then
-                        backup.SetParameterValue("NoeNarafzar", "3")
+                        rep.SetParameterValue("NoeNarafzar", "3")
                     Else
-                        backup.SetParameterValue("NoeNarafzar", "1")
+                        rep.SetParameterValue("NoeNarafzar", "1")
                     End If
                     ' C2 index 2 selects the arrears slip title. Any other index gives the normal
                     ' monthly title.
                     If G_Frm_M_gozaresh_Hogog01a.C2.SelectedIndex = 2 Then
-                        backup.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
+                        rep.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
                     Else
-                        backup.SetParameterValue("Noe", "فیش حقوق ماه")
+                        rep.SetParameterValue("Noe", "فیش حقوق ماه")
                     End If
                     ' Errors here and in the report setup are shown in a message. The outermost
                     ' block still swallows its own errors.
                     Try
-                        Form_gozaresh.CrystalReportViewer1.ReportSource = backup
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
                         Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Finally
-                        backup.Close()
-                        backup.Dispose()
+                        rep.Close()
+                        rep.Dispose()
                     End Try
 
                 Catch ex As Exception
@@ -166,26 +166,26 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
                     Next
 
 
-                    Dim backup As New rep_fish_hogogHame3
-                    rep_set.seting(backup)
-                    backup.SetDataSource(dshame)
-                    backup.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
-                    backup.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
+                    Dim rep As New rep_fish_hogogHame3
+                    rep_set.seting(rep)
+                    rep.SetDataSource(dshame)
+                    rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+                    rep.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
 
-                    backup.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+                    rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
                     If set_narmafzar.NoeMali() = 3 Then
-                        backup.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+                        rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
                     Else
-                        backup.SetParameterValue("shercat", Trim(set_data.name_shercat))
+                        rep.SetParameterValue("shercat", Trim(set_data.name_shercat))
                     End If
 
                     If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
-                        backup.SetParameterValue("tarikh", "")
+                        rep.SetParameterValue("tarikh", "")
                     Else
 
-                        backup.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+                        rep.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
                     End If
-                    backup.SetParameterValue("mablag_pardakhty", 0)
+                    rep.SetParameterValue("mablag_pardakhty", 0)
                     Dim shara As String = ""
 
                     Dim Mablag_ba_horof As String = ""
@@ -195,34 +195,34 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
                     End Try
 
-                    backup.SetParameterValue("mablag_pardakhty_ba_horof", Mablag_ba_horof)
+                    rep.SetParameterValue("mablag_pardakhty_ba_horof", Mablag_ba_horof)
                     If set_data.name_shercat = "شهرداری dradato" Then
-                        backup.SetParameterValue("sharh", " شماره حساب " & shara)
+                        rep.SetParameterValue("sharh", " شماره حساب " & shara)
                     Else
-                        backup.SetParameterValue("sharh", "مبلغ " & Mablag_ba_horof & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shara & " واریز شد")
+                        rep.SetParameterValue("sharh", "مبلغ " & Mablag_ba_horof & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shara & " واریز شد")
                     End If
 
-                    backup.SetParameterValue("code_p", "")
-                    backup.SetParameterValue("name_p", "")
+                    rep.SetParameterValue("code_p", "")
+                    rep.SetParameterValue("name_p", "")
 
                     If G_Frm_M_gozaresh_Hogog01a.CheckBx1.Checked = True Then
-                        backup.SetParameterValue("NoeNarafzar", "3")
+                        rep.SetParameterValue("NoeNarafzar", "3")
                     Else
-                        backup.SetParameterValue("NoeNarafzar", "1")
+                        rep.SetParameterValue("NoeNarafzar", "1")
                     End If
                     If G_Frm_M_gozaresh_Hogog01a.C2.SelectedIndex = 2 Then
-                        backup.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
+                        rep.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
                     Else
-                        backup.SetParameterValue("Noe", "فیش حقوق ماه")
+                        rep.SetParameterValue("Noe", "فیش حقوق ماه")
                     End If
                     Try
-                        Form_gozaresh.CrystalReportViewer1.ReportSource = backup
+                        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                         Form_gozaresh.ShowDialog()
                     Catch ex As Exception
                         Pmsgbox.ShowMessage(1, ex.Message, "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Finally
-                        backup.Close()
-                        backup.Dispose()
+                        rep.Close()
+                        rep.Dispose()
                     End Try
 
                 Catch ex As Exception
