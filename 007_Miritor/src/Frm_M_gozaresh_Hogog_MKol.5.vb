@@ -78,8 +78,8 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         End If
 
 
-        Dim re As New rep_mohasebe_hogog
-        rep_set.seting(re)
+        Dim rep As New rep_mohasebe_hogog
+        rep_set.seting(rep)
 
         Dim bime As String = ""
         Dim bazneshast As String = ""
@@ -516,7 +516,7 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
             Next
         End If
 
-        re.SetDataSource(ds)
+        rep.SetDataSource(ds)
 
         Dim semat1 As String = ""
         Dim semat2 As String = ""
@@ -550,57 +550,57 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
         End If
 
 
-        re.SetParameterValue("samat1", semat1)
-        re.SetParameterValue("name1", name1)
-        re.SetParameterValue("samat2", semat2)
-        re.SetParameterValue("name2", name2)
-        re.SetParameterValue("samat3", semat3)
-        re.SetParameterValue("name3", name3)
+        rep.SetParameterValue("samat1", semat1)
+        rep.SetParameterValue("name1", name1)
+        rep.SetParameterValue("samat2", semat2)
+        rep.SetParameterValue("name2", name2)
+        rep.SetParameterValue("samat3", semat3)
+        rep.SetParameterValue("name3", name3)
 
-        re.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
-        re.SetParameterValue("mah", Trim(set_name_mah(CStr(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1))))
-        re.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
-        re.SetParameterValue("shercat", Trim(set_data.name_shercat))
+        rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+        rep.SetParameterValue("mah", Trim(set_name_mah(CStr(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1))))
+        rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+        rep.SetParameterValue("shercat", Trim(set_data.name_shercat))
         ' With CheckBx2 checked, the report prints no date.
         If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
-            re.SetParameterValue("tarikh", "")
+            rep.SetParameterValue("tarikh", "")
         Else
-            re.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year(), dRemoteDate.Month(), dRemoteDate.Day()))
+            rep.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year(), dRemoteDate.Month(), dRemoteDate.Day()))
         End If
 
 
-        re.SetParameterValue("karkard", karkard)
-        re.SetParameterValue("mazaya1", mazaya1)
+        rep.SetParameterValue("karkard", karkard)
+        rep.SetParameterValue("mazaya1", mazaya1)
         ' This report always passes False here.
-        re.SetParameterValue("bimebazneshategi", False)
-        re.SetParameterValue("mazaya2", mazaya2)
-        re.SetParameterValue("mazaya3", mazaya3)
-        re.SetParameterValue("kosorat1", kosorat1)
-        re.SetParameterValue("kosorat2", kosorat2)
-        re.SetParameterValue("kosorat3", kosorat3)
-        re.SetParameterValue("taahodat1", taahodat1)
-        re.SetParameterValue("taahodat2", taahodat2)
+        rep.SetParameterValue("bimebazneshategi", False)
+        rep.SetParameterValue("mazaya2", mazaya2)
+        rep.SetParameterValue("mazaya3", mazaya3)
+        rep.SetParameterValue("kosorat1", kosorat1)
+        rep.SetParameterValue("kosorat2", kosorat2)
+        rep.SetParameterValue("kosorat3", kosorat3)
+        rep.SetParameterValue("taahodat1", taahodat1)
+        rep.SetParameterValue("taahodat2", taahodat2)
 
 
         ' Parameters are filled by slot, whatever the locals are called. comment1 to comment3 go
         ' to jam_mazaya1 to 3, comment11 to comment33 go to jam_kosorat1 to 3, and Jam1 and Jam2
         ' go to jam_taahodat1 and 2.
-        re.SetParameterValue("jam_mazaya1", bime)
-        re.SetParameterValue("jam_mazaya2", bazneshast)
-        re.SetParameterValue("jam_mazaya3", malyat)
-        re.SetParameterValue("jam_kosorat1", sanavat)
-        re.SetParameterValue("jam_kosorat2", rozharfe)
-        re.SetParameterValue("jam_kosorat3", etelaat_pardakhty)
-        re.SetParameterValue("jam_taahodat1", kosorat)
-        re.SetParameterValue("jam_taahodat2", mogarrymahaval)
-        re.SetParameterValue("jam_kol", jam_whole)
+        rep.SetParameterValue("jam_mazaya1", bime)
+        rep.SetParameterValue("jam_mazaya2", bazneshast)
+        rep.SetParameterValue("jam_mazaya3", malyat)
+        rep.SetParameterValue("jam_kosorat1", sanavat)
+        rep.SetParameterValue("jam_kosorat2", rozharfe)
+        rep.SetParameterValue("jam_kosorat3", etelaat_pardakhty)
+        rep.SetParameterValue("jam_taahodat1", kosorat)
+        rep.SetParameterValue("jam_taahodat2", mogarrymahaval)
+        rep.SetParameterValue("jam_kol", jam_whole)
 
-        re.SetParameterValue("Noe", "لیست جمع حقوق و مزایا ماه")
-        Form_gozaresh.CrystalReportViewer1.ReportSource = re
+        rep.SetParameterValue("Noe", "لیست جمع حقوق و مزایا ماه")
+        Form_gozaresh.CrystalReportViewer1.ReportSource = rep
         Form_gozaresh.ShowDialog()
         Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-        re.Close()
-        re.Dispose()
+        rep.Close()
+        rep.Dispose()
 
     End Sub
 
