@@ -46,10 +46,10 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             End If
         End If
 
-        Dim R As New rep_fish_hogog1
+        Dim rep As New rep_fish_hogog1
         Dim i As Integer
 
-        Call seting(R)
+        Call seting(rep)
 
         Dim dt_1_e As New DataTable
         Dim dt_2_e As New DataTable
@@ -163,8 +163,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
-            R.Close()
-            R.Dispose()
+            rep.Close()
+            rep.Dispose()
             Exit Sub
         End Try
 
@@ -230,9 +230,9 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         End If
 
 
-        R.SetDataSource(ds_1)
-        R.SetParameterValue("MashmolBime", mashmol_bime)
-        R.SetParameterValue("MashmolMaliyat", maliat_mashmol)
+        rep.SetDataSource(ds_1)
+        rep.SetParameterValue("MashmolBime", mashmol_bime)
+        rep.SetParameterValue("MashmolMaliyat", maliat_mashmol)
         'sanad2
         Dim dt_6 As New DataTable
 
@@ -250,29 +250,29 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
         Catch WW As Exception
 
         End Try
-        R.SetParameterValue("mabmande", mab_manadeh)
+        rep.SetParameterValue("mabmande", mab_manadeh)
 
-        R.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
-        R.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
+        rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+        rep.SetParameterValue("mah", Trim(set_name_mah(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1)))
 
         If Daemi = True Then
-            R.SetParameterValue("estakhdam", "کارکنان دائمی")
+            rep.SetParameterValue("estakhdam", "کارکنان دائمی")
         Else
-            R.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+            rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
         End If
         If set_narmafzar.NoeMali = 3 Then
-            R.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+            rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
         Else
-            R.SetParameterValue("shercat", Trim(set_data.name_shercat))
+            rep.SetParameterValue("shercat", Trim(set_data.name_shercat))
         End If
 
         If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
-            R.SetParameterValue("tarikh", "")
+            rep.SetParameterValue("tarikh", "")
         Else
-            R.SetParameterValue("tarikh", tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+            rep.SetParameterValue("tarikh", tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
 
         End If
-        R.SetParameterValue("mablag_pardakhty", mablag_pardakhty)
+        rep.SetParameterValue("mablag_pardakhty", mablag_pardakhty)
 
         Dim dt_3 As DataTable
         Dim tarikh_mah As String = Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "/" & (Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1).ToString("00") & "/01"
@@ -289,8 +289,8 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             adp_bank.Fill(dt_3)
         Catch ex As Exception
             MsgBox(ex.Message)
-            R.Close()
-            R.Dispose()
+            rep.Close()
+            rep.Dispose()
             Exit Sub
         End Try
         Dim shomare_hesab As String = ""
@@ -304,41 +304,41 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
         End Try
 
-        R.SetParameterValue("mablag_pardakhty_ba_horof", mab_str)
+        rep.SetParameterValue("mablag_pardakhty_ba_horof", mab_str)
         If set_data.name_shercat = "شرکت نمونه" Then
-            R.SetParameterValue("sharh", "شماره حساب " & shomare_hesab & " ")
+            rep.SetParameterValue("sharh", "شماره حساب " & shomare_hesab & " ")
         Else
-            R.SetParameterValue("sharh", "مبلغ " & mab_str & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shomare_hesab & " واریز شد")
+            rep.SetParameterValue("sharh", "مبلغ " & mab_str & " حقوق مزایای ماه " & set_name_mah(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & shomare_hesab & " واریز شد")
         End If
 
-        R.SetParameterValue("code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
-        R.SetParameterValue("name_p", Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString))
+        rep.SetParameterValue("code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
+        rep.SetParameterValue("name_p", Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString))
         If G_Frm_M_gozaresh_Hogog01a.CheckBx1.Checked = True Then
-            R.SetParameterValue("NoeNarafzar", "3")
+            rep.SetParameterValue("NoeNarafzar", "3")
         Else
-            R.SetParameterValue("NoeNarafzar", "1")
+            rep.SetParameterValue("NoeNarafzar", "1")
 
         End If
 
         If G_Frm_M_gozaresh_Hogog01a.C2.SelectedIndex = 2 Then
-            R.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
+            rep.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
         Else
-            R.SetParameterValue("Noe", "فیش حقوق ماه")
+            rep.SetParameterValue("Noe", "فیش حقوق ماه")
         End If
 
         Try
             If noe = "taki" Then
-                Form_gozaresh.CrystalReportViewer1.ReportSource = R
+                Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                 Form_gozaresh.ShowDialog()
             Else
-                R.PrintToPrinter(1, False, 1, 1000)
+                rep.PrintToPrinter(1, False, 1, 1000)
             End If
 
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            R.Close()
-            R.Dispose()
+            rep.Close()
+            rep.Dispose()
         End Try
 
     End Sub
