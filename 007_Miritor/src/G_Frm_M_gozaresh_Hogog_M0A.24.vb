@@ -14,28 +14,28 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     print_fishHame(i, "hame", True)
                 Next i
              
-                Dim r As New rep_fish_hogogHame
-                rep_set.seting(r)
-                r.SetDataSource(dshame)
-                r.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
+                Dim rep As New rep_fish_hogogHame
+                rep_set.seting(rep)
+                rep.SetDataSource(dshame)
+                rep.SetParameterValue("sal", Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text))
                 ' SelectedIndex is zero-based, so index 0 gives month "1".
-                r.SetParameterValue("mah", Trim(DateFunction.set_name_mah(CStr(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1))))
-                r.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
+                rep.SetParameterValue("mah", Trim(DateFunction.set_name_mah(CStr(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex + 1))))
+                rep.SetParameterValue("estakhdam", Trim(G_Frm_M_gozaresh_Hogog01a.te2.Text))
                 ' When NoeMali is 3, the village council name is printed instead of the
                 ' organisation name.
                 If set_narmafzar.NoeMali = 3 Then
-                    r.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
+                    rep.SetParameterValue("shercat", "دهیاری " & Trim(G_Frm_M_gozaresh_Hogog01a.TDeh.Text))
                 Else
-                    r.SetParameterValue("shercat", Trim(set_data.name_shercat))
+                    rep.SetParameterValue("shercat", Trim(set_data.name_shercat))
                 End If
                 ' When checked, the print date is left blank.
                 If G_Frm_M_gozaresh_Hogog01a.CheckBx2.Checked = True Then
-                    r.SetParameterValue("tarikh", "")
+                    rep.SetParameterValue("tarikh", "")
                 Else
-                    r.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
+                    rep.SetParameterValue("tarikh", MiladiToShamsi.tabdil(dRemoteDate.Year, dRemoteDate.Month, dRemoteDate.Day))
                 End If
 
-                r.SetParameterValue("mablag_pardakhty", 0)
+                rep.SetParameterValue("mablag_pardakhty", 0)
                 Dim hesabBank As String = ""
                 Dim mb As String = ""
                 ' If the conversion throws, the amount in words stays empty and printing goes on.
@@ -43,31 +43,31 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     mb = DateFunction.tabdel_harf(0)
                 Catch ex As Exception
                 End Try
-                r.SetParameterValue("mablag_pardakhty_ba_horof", mb)
-                r.SetParameterValue("sharh", "مبلغ " & mb & " حقوق مزایای ماه " & DateFunction.set_name_mah(CStr(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1)) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & hesabBank & " واریز شد")
-                r.SetParameterValue("code_p", "")
-                r.SetParameterValue("name_p", "")
+                rep.SetParameterValue("mablag_pardakhty_ba_horof", mb)
+                rep.SetParameterValue("sharh", "مبلغ " & mb & " حقوق مزایای ماه " & DateFunction.set_name_mah(CStr(Val(G_Frm_M_gozaresh_Hogog01a.c1.SelectedIndex) + 1)) & " سال" & Trim(G_Frm_M_gozaresh_Hogog01a.t1.Text) & "به شماره حساب" & hesabBank & " واریز شد")
+                rep.SetParameterValue("code_p", "")
+                rep.SetParameterValue("name_p", "")
                 If G_Frm_M_gozaresh_Hogog01a.CheckBx1.Checked = True Then
-                    r.SetParameterValue("NoeNarafzar", "3")
+                    rep.SetParameterValue("NoeNarafzar", "3")
                 Else
-                    r.SetParameterValue("NoeNarafzar", "1")
+                    rep.SetParameterValue("NoeNarafzar", "1")
                 End If
                 ' Only index 2 gives the deferred-salary title.
                 If G_Frm_M_gozaresh_Hogog01a.C2.SelectedIndex = 2 Then
-                    r.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
+                    rep.SetParameterValue("Noe", "فیش معوقه حقوق ماه")
                 Else
-                    r.SetParameterValue("Noe", "فیش حقوق ماه")
+                    rep.SetParameterValue("Noe", "فیش حقوق ماه")
                 End If
 
                 Try
-                    Form_gozaresh.CrystalReportViewer1.ReportSource = r
+                    Form_gozaresh.CrystalReportViewer1.ReportSource = rep
                     Form_gozaresh.ShowDialog()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 Finally
                     Form_gozaresh.CrystalReportViewer1.ReportSource = Nothing
-                    r.Close()
-                    r.Dispose()
+                    rep.Close()
+                    rep.Dispose()
                 End Try
 
 
