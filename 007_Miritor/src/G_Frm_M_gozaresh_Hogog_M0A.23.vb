@@ -224,25 +224,25 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
             End Try
         Next
-        ' aa is the longest of the three lists, so every item gets a row.
-        Dim aa, bb As Integer
-        aa = 0
+        ' tedad_satr is the longest of the three lists, so every item gets a row.
+        Dim tedad_satr, bb As Integer
+        tedad_satr = 0
         If dt_work.Rows.Count > 0 Then
-            aa = dt_work.Rows.Count
+            tedad_satr = dt_work.Rows.Count
         End If
-        If dt_daryafti.Rows.Count > aa Then
-            aa = dt_daryafti.Rows.Count
+        If dt_daryafti.Rows.Count > tedad_satr Then
+            tedad_satr = dt_daryafti.Rows.Count
         End If
-        If dt_vagozary.Rows.Count > aa Then
-            aa = dt_vagozary.Rows.Count
+        If dt_vagozary.Rows.Count > tedad_satr Then
+            tedad_satr = dt_vagozary.Rows.Count
         End If
 
         ' bb is the index of the first row added for this employee; earlier employees' rows stay
         ' in front of it.
         bb = dshame.Tables("fish_hogog").Rows.Count
 
-        If aa > 0 Then
-            For h As Integer = 0 To aa - 1
+        If tedad_satr > 0 Then
+            For h As Integer = 0 To tedad_satr - 1
                 ' Each row starts blank, with zero amounts, the employee code and name, and the
                 ' total. The three lists then fill their own column pairs from bb, and a shorter
                 ' list leaves its cells blank.
