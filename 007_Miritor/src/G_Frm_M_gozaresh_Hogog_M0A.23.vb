@@ -225,7 +225,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             End Try
         Next
         ' tedad_satr is the longest of the three lists, so every item gets a row.
-        Dim tedad_satr, bb As Integer
+        Dim tedad_satr, satr_aval As Integer
         tedad_satr = 0
         If dt_work.Rows.Count > 0 Then
             tedad_satr = dt_work.Rows.Count
@@ -237,37 +237,37 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
             tedad_satr = dt_vagozary.Rows.Count
         End If
 
-        ' bb is the index of the first row added for this employee; earlier employees' rows stay
+        ' satr_aval is the index of the first row added for this employee; earlier employees' rows stay
         ' in front of it.
-        bb = dshame.Tables("fish_hogog").Rows.Count
+        satr_aval = dshame.Tables("fish_hogog").Rows.Count
 
         If tedad_satr > 0 Then
             For h As Integer = 0 To tedad_satr - 1
                 ' Each row starts blank, with zero amounts, the employee code and name, and the
-                ' total. The three lists then fill their own column pairs from bb, and a shorter
+                ' total. The three lists then fill their own column pairs from satr_aval, and a shorter
                 ' list leaves its cells blank.
                 dshame.Tables("fish_hogog").Rows.Add("", "", "", 0, "", 0, Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString), Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString), sum_mazaya)
             Next
             If dt_work.Rows.Count > 0 Then
                 For h As Integer = 0 To dt_work.Rows.Count - 1
-                    dshame.Tables("fish_hogog").Rows(h + bb)(0) = dt_work.Rows(h)(0)
-                    dshame.Tables("fish_hogog").Rows(h + bb)(1) = dt_work.Rows(h)(2)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(0) = dt_work.Rows(h)(0)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(1) = dt_work.Rows(h)(2)
 
                 Next
             End If
             If dt_daryafti.Rows.Count > 0 Then
                 For h As Integer = 0 To dt_daryafti.Rows.Count - 1
-                    dshame.Tables("fish_hogog").Rows(h + bb)(2) = dt_daryafti.Rows(h)(0)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(2) = dt_daryafti.Rows(h)(0)
 
-                    dshame.Tables("fish_hogog").Rows(h + bb)(3) = dt_daryafti.Rows(h)(1)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(3) = dt_daryafti.Rows(h)(1)
 
                 Next
             End If
             If dt_vagozary.Rows.Count > 0 Then
                 For h As Integer = 0 To dt_vagozary.Rows.Count - 1
-                    dshame.Tables("fish_hogog").Rows(h + bb)(4) = dt_vagozary.Rows(h)(0)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(4) = dt_vagozary.Rows(h)(0)
 
-                    dshame.Tables("fish_hogog").Rows(h + bb)(5) = dt_vagozary.Rows(h)(1)
+                    dshame.Tables("fish_hogog").Rows(h + satr_aval)(5) = dt_vagozary.Rows(h)(1)
 
                 Next
             End If
