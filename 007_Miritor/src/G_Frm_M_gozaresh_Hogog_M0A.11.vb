@@ -1079,29 +1079,29 @@ khorooj:
                 sanaad_moavage = objDbfunctions.FunQry_sys(" select adammohasebebimemaliyatmoavage  from shercat where adammohasebebimemaliyatmoavage='1' ", ClsFunction.DataType.DataTable)
                 If mohasebe_moavage = True And sanaad_moavage.Rows.Count > 0 Then
                     sum_kosorat = sum_kosorat - Val(DataGridView1.Rows(ii).Cells("mablag_maliat").Value.ToString)
-                    Dim mm1 As New DataTable
+                    Dim dt_magdar As New DataTable
                     Dim mm As Double = 0
 
-                    mm1 = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'mablag_maliat'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+                    dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'mablag_maliat'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
-                    If mm1.Rows.Count > 0 Then
-                        mm = Val(mm1.Rows(0).Item(0).ToString)
+                    If dt_magdar.Rows.Count > 0 Then
+                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
                     DataGridView1.Rows(ii).Cells("mablag_maliat").Value = mm
                     sum_kosorat = sum_kosorat + mm
                     mm = 0
-                    mm1 = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol'   and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & " and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
-                    If mm1.Rows.Count > 0 Then
-                        mm = Val(mm1.Rows(0).Item(0).ToString)
+                    dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol'   and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & " and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+                    If dt_magdar.Rows.Count > 0 Then
+                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
                     DataGridView1.Rows(ii).Cells("bime_mashmol").Value = mm
 
                     mm = 0
-                    mm1 = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol_baznashastagi'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+                    dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol_baznashastagi'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
 
-                    If mm1.Rows.Count > 0 Then
-                        mm = Val(mm1.Rows(0).Item(0).ToString)
+                    If dt_magdar.Rows.Count > 0 Then
+                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
 
 
@@ -1109,11 +1109,11 @@ khorooj:
 
 
                     mm = 0
-                    mm1 = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'maliat_mashmol'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
+                    dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'maliat_mashmol'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
 
-                    If mm1.Rows.Count > 0 Then
-                        mm = Val(mm1.Rows(0).Item(0).ToString)
+                    If dt_magdar.Rows.Count > 0 Then
+                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
 
 
