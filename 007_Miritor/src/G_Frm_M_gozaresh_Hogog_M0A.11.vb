@@ -1080,44 +1080,44 @@ khorooj:
                 If mohasebe_moavage = True And sanaad_moavage.Rows.Count > 0 Then
                     sum_kosorat = sum_kosorat - Val(DataGridView1.Rows(ii).Cells("mablag_maliat").Value.ToString)
                     Dim dt_magdar As New DataTable
-                    Dim mm As Double = 0
+                    Dim magdar As Double = 0
 
                     dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'mablag_maliat'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
                     If dt_magdar.Rows.Count > 0 Then
-                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
+                        magdar = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
-                    DataGridView1.Rows(ii).Cells("mablag_maliat").Value = mm
-                    sum_kosorat = sum_kosorat + mm
-                    mm = 0
+                    DataGridView1.Rows(ii).Cells("mablag_maliat").Value = magdar
+                    sum_kosorat = sum_kosorat + magdar
+                    magdar = 0
                     dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol'   and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & " and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
                     If dt_magdar.Rows.Count > 0 Then
-                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
+                        magdar = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
-                    DataGridView1.Rows(ii).Cells("bime_mashmol").Value = mm
+                    DataGridView1.Rows(ii).Cells("bime_mashmol").Value = magdar
 
-                    mm = 0
+                    magdar = 0
                     dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'bime_mashmol_baznashastagi'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
 
                     If dt_magdar.Rows.Count > 0 Then
-                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
+                        magdar = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
 
 
-                    DataGridView1.Rows(ii).Cells("bime_mashmol_baznashastagi").Value = mm
+                    DataGridView1.Rows(ii).Cells("bime_mashmol_baznashastagi").Value = magdar
 
 
-                    mm = 0
+                    magdar = 0
                     dt_magdar = objDbfunctions.FunQry("select magdar from p_M_Mohasebe_Hogog where  noe_amalkar=N'maliat_mashmol'  and sal_jari=" & Val(sal) & " and mah_jari=" & Val(mah) & "  and code_p=N'" & Trim(DataGridView1.Rows(ii).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and code_estakhdam=" & Val(code_estakhdam) & "    and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
 
 
                     If dt_magdar.Rows.Count > 0 Then
-                        mm = Val(dt_magdar.Rows(0).Item(0).ToString)
+                        magdar = Val(dt_magdar.Rows(0).Item(0).ToString)
                     End If
 
 
-                    DataGridView1.Rows(ii).Cells("maliat_mashmol").Value = mm
+                    DataGridView1.Rows(ii).Cells("maliat_mashmol").Value = magdar
 
                 End If
 
