@@ -30,7 +30,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim dt_select2 As Data.DataTable
         Dim f2, g2 As Integer
         Dim rowf, row_name As String
-        Dim aa, ab, ac, one_hour_kar As Integer
+        Dim roz, ab, ac, one_hour_kar As Integer
         Dim sum_saat_kar, sum_saat_kar_ch As Double
         Dim y_col, mosavage_col As Integer
         Dim x2 As Integer
@@ -83,7 +83,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         If dt.Rows.Count > 0 Then
             dt_select2 = New Data.DataTable
             For f2 = 0 To dt.Rows.Count - 1
-                aa = 0
+                roz = 0
                 ab = 0
                 ac = 0
                 rowf = ""
@@ -94,11 +94,11 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                         ' Each unit word found in a name sets one part. If several names contain
                         ' the same word, the last row read wins.
                         If InStr(dt_select2.Rows(g2)(0).ToString, "روز") <> 0 Then
-                            aa = Val(dt_select2.Rows(g2)(1).ToString)
+                            roz = Val(dt_select2.Rows(g2)(1).ToString)
                         End If
 
                         If InStr(dt_select2.Rows(g2)(0).ToString, "مورد") <> 0 Then
-                            aa = Val(dt_select2.Rows(g2)(1).ToString)
+                            roz = Val(dt_select2.Rows(g2)(1).ToString)
                         End If
 
                         If InStr(dt_select2.Rows(g2)(0).ToString, "ساعت") <> 0 Then
@@ -114,16 +114,16 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 ' The count, hours and minutes are formatted as "12 _ 3 : 40", "3 : 0" or "12".
                 ' When all parts are zero the text stays empty.
-                If aa > 0 And (ab > 0 Or ac > 0) Then
-                    rowf = aa.ToString & " _ " & ab.ToString & " : " & ac.ToString
+                If roz > 0 And (ab > 0 Or ac > 0) Then
+                    rowf = roz.ToString & " _ " & ab.ToString & " : " & ac.ToString
                 End If
-                If aa = 0 And (ab > 0 Or ac > 0) Then
+                If roz = 0 And (ab > 0 Or ac > 0) Then
                     rowf = ab.ToString & " : " & ac.ToString
                 End If
 
 
-                If aa > 0 And ab = 0 And ac = 0 Then
-                    rowf = aa.ToString
+                If roz > 0 And ab = 0 And ac = 0 Then
+                    rowf = roz.ToString
                 End If
 
 
