@@ -30,7 +30,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim dt_select2 As Data.DataTable
         Dim f2, g2 As Integer
         Dim rowf, row_name As String
-        Dim roz, ab, ac, one_hour_kar As Integer
+        Dim roz, sa, ac, one_hour_kar As Integer
         Dim sum_saat_kar, sum_saat_kar_ch As Double
         Dim y_col, mosavage_col As Integer
         Dim x2 As Integer
@@ -84,7 +84,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             dt_select2 = New Data.DataTable
             For f2 = 0 To dt.Rows.Count - 1
                 roz = 0
-                ab = 0
+                sa = 0
                 ac = 0
                 rowf = ""
                 '================================== ckeck saa==========================
@@ -102,7 +102,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                         End If
 
                         If InStr(dt_select2.Rows(g2)(0).ToString, "ساعت") <> 0 Then
-                            ab = Val(dt_select2.Rows(g2)(1).ToString)
+                            sa = Val(dt_select2.Rows(g2)(1).ToString)
                         End If
 
                         If InStr(dt_select2.Rows(g2)(0).ToString, "دقیقه") <> 0 Then
@@ -114,15 +114,15 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 ' The count, hours and minutes are formatted as "12 _ 3 : 40", "3 : 0" or "12".
                 ' When all parts are zero the text stays empty.
-                If roz > 0 And (ab > 0 Or ac > 0) Then
-                    rowf = roz.ToString & " _ " & ab.ToString & " : " & ac.ToString
+                If roz > 0 And (sa > 0 Or ac > 0) Then
+                    rowf = roz.ToString & " _ " & sa.ToString & " : " & ac.ToString
                 End If
-                If roz = 0 And (ab > 0 Or ac > 0) Then
-                    rowf = ab.ToString & " : " & ac.ToString
+                If roz = 0 And (sa > 0 Or ac > 0) Then
+                    rowf = sa.ToString & " : " & ac.ToString
                 End If
 
 
-                If roz > 0 And ab = 0 And ac = 0 Then
+                If roz > 0 And sa = 0 And ac = 0 Then
                     rowf = roz.ToString
                 End If
 
