@@ -30,7 +30,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim dt_select2 As Data.DataTable
         Dim f2, g2 As Integer
         Dim rowf, row_name As String
-        Dim roz, sa, ac, one_hour_kar As Integer
+        Dim roz, sa, de, one_hour_kar As Integer
         Dim sum_saat_kar, sum_saat_kar_ch As Double
         Dim y_col, mosavage_col As Integer
         Dim x2 As Integer
@@ -85,7 +85,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
             For f2 = 0 To dt.Rows.Count - 1
                 roz = 0
                 sa = 0
-                ac = 0
+                de = 0
                 rowf = ""
                 '================================== ckeck saa==========================
                 dt_select2 = objDbfunctions.FunQry(" select name,sum(magdar) from p_Ev_Etelaate_Mahane where  code_estakhdam=" & Val(G_Frm_M_gozaresh_Hogog3.te1.Text) & "  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and ((sal_jari>" & Val(G_Frm_M_gozaresh_Hogog3.t1.Text) & " or (sal_jari=" & Val(G_Frm_M_gozaresh_Hogog3.t1.Text) & " and mah_jari>=" & Val(G_Frm_M_gozaresh_Hogog3.c1.SelectedIndex) + 1 & ")) and (sal_jari<" & Val(G_Frm_M_gozaresh_Hogog3.t2.Text) & " or (sal_jari=" & Val(G_Frm_M_gozaresh_Hogog3.t2.Text) & " and mah_jari<=" & Val(G_Frm_M_gozaresh_Hogog3.c2.SelectedIndex) + 1 & "))) and   code_p=N'" & Replace(Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString), "'", "''") & "' and name like N'%" & Replace(Trim(dt.Rows(f2)(0).ToString), "'", "''") & "%' and noe like N'%k%' group by name ", ClsFunction.DataType.DataTable)
@@ -106,7 +106,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                         End If
 
                         If InStr(dt_select2.Rows(g2)(0).ToString, "دقیقه") <> 0 Then
-                            ac = Val(dt_select2.Rows(g2)(1).ToString)
+                            de = Val(dt_select2.Rows(g2)(1).ToString)
                         End If
                     Next
                 End If
@@ -114,15 +114,15 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
 
                 ' The count, hours and minutes are formatted as "12 _ 3 : 40", "3 : 0" or "12".
                 ' When all parts are zero the text stays empty.
-                If roz > 0 And (sa > 0 Or ac > 0) Then
-                    rowf = roz.ToString & " _ " & sa.ToString & " : " & ac.ToString
+                If roz > 0 And (sa > 0 Or de > 0) Then
+                    rowf = roz.ToString & " _ " & sa.ToString & " : " & de.ToString
                 End If
-                If roz = 0 And (sa > 0 Or ac > 0) Then
-                    rowf = sa.ToString & " : " & ac.ToString
+                If roz = 0 And (sa > 0 Or de > 0) Then
+                    rowf = sa.ToString & " : " & de.ToString
                 End If
 
 
-                If roz > 0 And sa = 0 And ac = 0 Then
+                If roz > 0 And sa = 0 And de = 0 Then
                     rowf = roz.ToString
                 End If
 
