@@ -246,7 +246,6 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         End If
 
         CType(rep, ReportDocument).SetParameterValue("mablag_pardakhty", dec_sum_pardakhty)
-        Dim horof_mablagh_pardakhty As String = ""
         Dim tt As String = ""
         Try
             ' If conversion to words fails, the words parameter is left empty.
