@@ -246,15 +246,15 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         End If
 
         CType(rep, ReportDocument).SetParameterValue("mablag_pardakhty", dec_sum_pardakhty)
-        Dim tt As String = ""
+        Dim horof_mablagh_pardakhty As String = ""
         Try
             ' If conversion to words fails, the words parameter is left empty.
-            tt = DateFunction.tabdel_harf(dec_sum_pardakhty.ToString)
+            horof_mablagh_pardakhty = DateFunction.tabdel_harf(dec_sum_pardakhty.ToString)
         Catch ex As Exception
 
         End Try
 
-        CType(rep, ReportDocument).SetParameterValue("mablag_pardakhty_ba_horof", tt)
+        CType(rep, ReportDocument).SetParameterValue("mablag_pardakhty_ba_horof", horof_mablagh_pardakhty)
         CType(rep, ReportDocument).SetParameterValue("sharh", "")
         CType(rep, ReportDocument).SetParameterValue("code_p", Trim(DataGridView1.Rows(row_count).Cells(0).Value.ToString))
         CType(rep, ReportDocument).SetParameterValue("name_p", Trim(DataGridView1.Rows(row_count).Cells(1).Value.ToString))
