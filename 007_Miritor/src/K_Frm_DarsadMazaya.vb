@@ -338,11 +338,11 @@ Public Class K_Frm_DarsadMazaya
         ' point itself passes.
         If Val(t3.Text.Trim + e.KeyChar.ToString) > 100 Then e.Handled = True
         If t3.Text.Trim.IndexOf(".") > -1 And e.KeyChar.ToString = "." Then e.Handled = True
-        Dim A As Integer = t3.Text.Trim.IndexOf(".")
+        Dim mahal_momayez As Integer = t3.Text.Trim.IndexOf(".")
 
         ' Backspace is never blocked by this rule. With one digit before the point the text stops
         ' at four characters, so "5.2" plus "5" gives 5.25 but a further digit is refused.
-        If e.KeyChar.ToString <> ChrW(8) And ((t3.Text.Trim + e.KeyChar).Length > A + 3 And A = 2 Or (t3.Text.Trim + e.KeyChar).Length > A + 3 And A = 1) Then e.Handled = True
+        If e.KeyChar.ToString <> ChrW(8) And ((t3.Text.Trim + e.KeyChar).Length > mahal_momayez + 3 And mahal_momayez = 2 Or (t3.Text.Trim + e.KeyChar).Length > mahal_momayez + 3 And mahal_momayez = 1) Then e.Handled = True
 
     End Sub
 
