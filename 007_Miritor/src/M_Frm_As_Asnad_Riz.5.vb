@@ -39,12 +39,12 @@ Partial Class M_Frm_As_Asnad_Riz
                                     ClsFunction.DataType.DataTable)
 
             If td.Rows.Count > 0 Then
-                Dim aa, bb As String
+                Dim code_h, bb As String
                 For ii As Integer = 0 To td.Rows.Count - 1
-                    aa = ""
+                    code_h = ""
                     bb = ""
                     Try
-                        aa = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(td.Rows(ii).Item("code_g").ToString) & _
+                        code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(td.Rows(ii).Item("code_g").ToString) & _
                                "' and code_k='" & Val(td.Rows(ii).Item("code_k").ToString) & _
                                "' and code_m='" & Val(td.Rows(ii).Item("code_m").ToString) & "' and code_t='" & _
                                Val(td.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
@@ -57,12 +57,12 @@ Partial Class M_Frm_As_Asnad_Riz
                        Val(td.Rows(ii).Item("code_t2").ToString) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", _
                     ClsFunction.DataType.string).ToString.Trim
                         ' Holds the main account code alone, before the linked-account code is
-                        ' appended to aa. The grid's code column is filled from this.
-                        td.Rows(ii).Item("code_h1") = aa
+                        ' appended to code_h. The grid's code column is filled from this.
+                        td.Rows(ii).Item("code_h1") = code_h
                         ' A linked account is looked up only when code_v1 is positive. Its code is
                         ' appended to the main code, and its name is joined with " - ".
                         If Val(td.Rows(ii).Item("code_v1").ToString) > 0 Then
-                            aa = aa + objDbfunctions.FunQry("select code_h  from code_hasabvabaste  where  code_groh='" & Val(td.Rows(ii).Item("code_v1").ToString) & _
+                            code_h = code_h + objDbfunctions.FunQry("select code_h  from code_hasabvabaste  where  code_groh='" & Val(td.Rows(ii).Item("code_v1").ToString) & _
                                "' and code_m='" & Val(td.Rows(ii).Item("code_v2").ToString) & "' and code_m1='" & _
                                Val(td.Rows(ii).Item("code_m1").ToString) & "' and code_m2='" & _
                                Val(td.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
@@ -79,7 +79,7 @@ Partial Class M_Frm_As_Asnad_Riz
                         Throw
                     End Try
                     ' A failed lookup is passed on and ends the method.
-                    td.Rows(ii).Item("code_h") = aa
+                    td.Rows(ii).Item("code_h") = code_h
                     td.Rows(ii).Item("name_h") = bb
                 Next
             End If
@@ -105,12 +105,12 @@ Partial Class M_Frm_As_Asnad_Riz
                                      ClsFunction.DataType.DataTable)
 
             If d.Rows.Count > 0 Then
-                Dim aa, bb As String
+                Dim code_h, bb As String
                 For ii As Integer = 0 To d.Rows.Count - 1
-                    aa = ""
+                    code_h = ""
                     bb = ""
                     Try
-                        aa = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(d.Rows(ii).Item("code_g").ToString) & _
+                        code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(d.Rows(ii).Item("code_g").ToString) & _
                                "' and code_k='" & Val(d.Rows(ii).Item("code_k").ToString) & _
                                "' and code_m='" & Val(d.Rows(ii).Item("code_m").ToString) & "' and code_t='" & _
                                Val(d.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
@@ -124,9 +124,9 @@ Partial Class M_Frm_As_Asnad_Riz
                     ClsFunction.DataType.string).ToString.Trim
                         ' Replaces sanad2.code_h with the main account code from code_hasab. This
                         ' matches what code_h1 holds on the computed path.
-                        d.Rows(ii).Item("code_h") = aa
+                        d.Rows(ii).Item("code_h") = code_h
                         If Val(d.Rows(ii).Item("code_v1").ToString) > 0 Then
-                            aa = aa + objDbfunctions.FunQry("select code_h  from code_hasabvabaste  where  code_groh='" & Val(d.Rows(ii).Item("code_v1").ToString) & _
+                            code_h = code_h + objDbfunctions.FunQry("select code_h  from code_hasabvabaste  where  code_groh='" & Val(d.Rows(ii).Item("code_v1").ToString) & _
                                "' and code_m='" & Val(d.Rows(ii).Item("code_v2").ToString) & "' and code_m1='" & _
                                Val(d.Rows(ii).Item("code_m1").ToString) & "' and code_m2='" & _
                                Val(d.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
@@ -142,7 +142,7 @@ Partial Class M_Frm_As_Asnad_Riz
                     Catch ex As Exception
                         Throw
                     End Try
-                    d.Rows(ii).Item("code_hv") = aa
+                    d.Rows(ii).Item("code_hv") = code_h
                     d.Rows(ii).Item("name_hv") = bb
                 Next
             End If
