@@ -39,10 +39,10 @@ Partial Class M_Frm_As_Asnad_Riz
                                     ClsFunction.DataType.DataTable)
 
             If td.Rows.Count > 0 Then
-                Dim code_h, bb As String
+                Dim code_h, name_h As String
                 For ii As Integer = 0 To td.Rows.Count - 1
                     code_h = ""
-                    bb = ""
+                    name_h = ""
                     Try
                         code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(td.Rows(ii).Item("code_g").ToString) & _
                                "' and code_k='" & Val(td.Rows(ii).Item("code_k").ToString) & _
@@ -50,7 +50,7 @@ Partial Class M_Frm_As_Asnad_Riz
                                Val(td.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
                                Val(td.Rows(ii).Item("code_t2").ToString) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", _
                             ClsFunction.DataType.string).ToString.Trim
-                        bb = objDbfunctions.FunQry("select name_m  from code_hasab  where  code_g='" & Val(td.Rows(ii).Item("code_g").ToString) & _
+                        name_h = objDbfunctions.FunQry("select name_m  from code_hasab  where  code_g='" & Val(td.Rows(ii).Item("code_g").ToString) & _
                        "' and code_k='" & Val(td.Rows(ii).Item("code_k").ToString) & _
                        "' and code_m='" & Val(td.Rows(ii).Item("code_m").ToString) & "' and code_t='" & _
                        Val(td.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
@@ -68,7 +68,7 @@ Partial Class M_Frm_As_Asnad_Riz
                                Val(td.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
                                Val(td.Rows(ii).Item("code_m3").ToString) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", _
                             ClsFunction.DataType.string)
-                            bb = bb & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(td.Rows(ii).Item("code_v1").ToString) & _
+                            name_h = name_h & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(td.Rows(ii).Item("code_v1").ToString) & _
                                "' and code_m='" & Val(td.Rows(ii).Item("code_v2").ToString) & "' and code_m1='" & _
                                Val(td.Rows(ii).Item("code_m1").ToString) & "' and code_m2='" & _
                                Val(td.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
@@ -80,7 +80,7 @@ Partial Class M_Frm_As_Asnad_Riz
                     End Try
                     ' A failed lookup is passed on and ends the method.
                     td.Rows(ii).Item("code_h") = code_h
-                    td.Rows(ii).Item("name_h") = bb
+                    td.Rows(ii).Item("name_h") = name_h
                 Next
             End If
             Dim ts As New DataTable
@@ -105,10 +105,10 @@ Partial Class M_Frm_As_Asnad_Riz
                                      ClsFunction.DataType.DataTable)
 
             If d.Rows.Count > 0 Then
-                Dim code_h, bb As String
+                Dim code_h, name_h As String
                 For ii As Integer = 0 To d.Rows.Count - 1
                     code_h = ""
-                    bb = ""
+                    name_h = ""
                     Try
                         code_h = objDbfunctions.FunQry("select code_h  from code_hasab  where  code_g='" & Val(d.Rows(ii).Item("code_g").ToString) & _
                                "' and code_k='" & Val(d.Rows(ii).Item("code_k").ToString) & _
@@ -116,7 +116,7 @@ Partial Class M_Frm_As_Asnad_Riz
                                Val(d.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
                                Val(d.Rows(ii).Item("code_t2").ToString) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", _
                             ClsFunction.DataType.string).ToString.Trim
-                        bb = objDbfunctions.FunQry("select name_m  from code_hasab  where  code_g='" & Val(d.Rows(ii).Item("code_g").ToString) & _
+                        name_h = objDbfunctions.FunQry("select name_m  from code_hasab  where  code_g='" & Val(d.Rows(ii).Item("code_g").ToString) & _
                        "' and code_k='" & Val(d.Rows(ii).Item("code_k").ToString) & _
                        "' and code_m='" & Val(d.Rows(ii).Item("code_m").ToString) & "' and code_t='" & _
                        Val(d.Rows(ii).Item("code_t").ToString) & "' and code_t2='" & _
@@ -132,7 +132,7 @@ Partial Class M_Frm_As_Asnad_Riz
                                Val(d.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
                                Val(d.Rows(ii).Item("code_m3").ToString) & "' and  salmali='" & id_salmali & "' and  code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   ", _
                             ClsFunction.DataType.string)
-                            bb = bb & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(d.Rows(ii).Item("code_v1").ToString) & _
+                            name_h = name_h & " - " & objDbfunctions.FunQry("select name_h  from code_hasabvabaste  where  code_groh='" & Val(d.Rows(ii).Item("code_v1").ToString) & _
                                "' and code_m='" & Val(d.Rows(ii).Item("code_v2").ToString) & "' and code_m1='" & _
                                Val(d.Rows(ii).Item("code_m1").ToString) & "' and code_m2='" & _
                                Val(d.Rows(ii).Item("code_m2").ToString) & "' and code_m3='" & _
@@ -143,7 +143,7 @@ Partial Class M_Frm_As_Asnad_Riz
                         Throw
                     End Try
                     d.Rows(ii).Item("code_hv") = code_h
-                    d.Rows(ii).Item("name_hv") = bb
+                    d.Rows(ii).Item("name_hv") = name_h
                 Next
             End If
             ' Reached when there are neither computed nor saved rows. Posted rows in ts only
