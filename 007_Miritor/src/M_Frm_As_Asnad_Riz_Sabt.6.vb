@@ -337,13 +337,13 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 If dtMzya.Rows.Count > 0 Then Throw
             End Try
 
-            Dim code_g, kk, mm, tt, t2, goroh, zirgoroh, m1, m2, m3 As String
+            Dim code_g, code_k, mm, tt, t2, goroh, zirgoroh, m1, m2, m3 As String
 
 
             ' Only the first mapping row is used, even if the benefit join returns several.
             If dtMzyaH.Rows.Count > 0 Then
                 code_g = Val(dtMzyaH.Rows(0).Item(0).ToString)
-                kk = Val(dtMzyaH.Rows(0).Item(1).ToString)
+                code_k = Val(dtMzyaH.Rows(0).Item(1).ToString)
                 mm = Val(dtMzyaH.Rows(0).Item(2).ToString)
                 tt = Val(dtMzyaH.Rows(0).Item(3).ToString)
                 t2 = Val(dtMzyaH.Rows(0).Item(4).ToString)
@@ -367,9 +367,9 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 Dim r As Integer = max_row(code_s)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@r", r)
                 Dim farm As New calriro.Form_tarif_hasab
-                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h", farm.code_hasab(code_g, kk, mm, tt, t2))
+                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h", farm.code_hasab(code_g, code_k, mm, tt, t2))
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_g", code_g)
-                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_k", kk)
+                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_k", code_k)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_m", mm)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_t", tt)
 
@@ -390,17 +390,17 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 If goroh > 0 Then
                     If zirgoh.Rows.Count > 0 Then
                         If zirgoh.Rows(0).Item(1).ToString.Trim <> "" Then
-                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, kk, mm, tt, t2) & zirgoh.Rows(0).Item(1).ToString.Trim)
+                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, mm, tt, t2) & zirgoh.Rows(0).Item(1).ToString.Trim)
                         Else
-                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, kk, mm, tt, t2) & goroh.ToString.Trim & zirgoroh.ToString.Trim)
+                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, mm, tt, t2) & goroh.ToString.Trim & zirgoroh.ToString.Trim)
                         End If
                         com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", Trim(zirgoh.Rows(0).Item(0).ToString))
                     Else
-                        com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, kk, mm, tt, t2))
+                        com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, mm, tt, t2))
                         com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", "")
                     End If
                 Else
-                    com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, kk, mm, tt, t2))
+                    com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, mm, tt, t2))
                     com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", "")
                 End If
 
@@ -452,9 +452,9 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                     com_sanad2_zir_As_Pardakht_HogogM.ExecuteNonQuery()
                 End If
                 ' The cost-centre row is written only when all five conditions hold: positive
-                ' total, salsalmali above 1398, NoeMali equal to 1, code_g equal to 8 and kk above 0.
+                ' total, salsalmali above 1398, NoeMali equal to 1, code_g equal to 8 and code_k above 0.
                 ' It reuses r from the benefit line just inserted. Its insert errors are ignored.
-                If monbde > 0 And set_data.salsalmali > 1398 And set_narmafzar.NoeMali = 1 And Val(code_g) = 8 And Val(kk) > 0 Then
+                If monbde > 0 And set_data.salsalmali > 1398 And set_narmafzar.NoeMali = 1 And Val(code_g) = 8 And Val(code_k) > 0 Then
                     Try
                         objDbfunctions.FunQry("insert into sanad2markazhazine select " & Trim(set_data.id_salmali) & " as  salmali,  " & code_s & " as  code_s, '" & r & "' as r, '" & set_data.code_a & "' as code_a,'" & set_data.code_sh & "' as  code_sh, '" & set_data.code_b & "' as  code_b, '" & set_data.code_da & "' as code_da, '" & set_data.code_dy & "' as code_dy, '" & (Val(goroh)) & "' as code_goroh, '" & Val(zirgoroh) & "' as code_zirgoroh, '" & monbde & "' as  mab, '" & Val(m1) & "' as code_m1, '" & Val(m2) & "' as code_m2,'" & Val(m3) & "'  as  code_m3 ", ClsFunction.DataType.DataTable)
                     Catch ex As Exception
