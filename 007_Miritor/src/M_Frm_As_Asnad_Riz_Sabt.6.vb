@@ -337,7 +337,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 If dtMzya.Rows.Count > 0 Then Throw
             End Try
 
-            Dim code_g, code_k, code_m, tt, t2, goroh, zirgoroh, m1, m2, m3 As String
+            Dim code_g, code_k, code_m, code_t, t2, goroh, zirgoroh, m1, m2, m3 As String
 
 
             ' Only the first mapping row is used, even if the benefit join returns several.
@@ -345,7 +345,7 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 code_g = Val(dtMzyaH.Rows(0).Item(0).ToString)
                 code_k = Val(dtMzyaH.Rows(0).Item(1).ToString)
                 code_m = Val(dtMzyaH.Rows(0).Item(2).ToString)
-                tt = Val(dtMzyaH.Rows(0).Item(3).ToString)
+                code_t = Val(dtMzyaH.Rows(0).Item(3).ToString)
                 t2 = Val(dtMzyaH.Rows(0).Item(4).ToString)
                 goroh = Val(dtMzyaH.Rows(0).Item(5).ToString)
                 zirgoroh = Val(dtMzyaH.Rows(0).Item(6).ToString)
@@ -367,11 +367,11 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 Dim r As Integer = max_row(code_s)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@r", r)
                 Dim farm As New calriro.Form_tarif_hasab
-                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h", farm.code_hasab(code_g, code_k, code_m, tt, t2))
+                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h", farm.code_hasab(code_g, code_k, code_m, code_t, t2))
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_g", code_g)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_k", code_k)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_m", code_m)
-                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_t", tt)
+                com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_t", code_t)
 
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@sharh_articl", M_Frm_As_Pardakht_Hogog1.t7.Text)
                 com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@mab_bad", monbde)
@@ -390,17 +390,17 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                 If goroh > 0 Then
                     If zirgoh.Rows.Count > 0 Then
                         If zirgoh.Rows(0).Item(1).ToString.Trim <> "" Then
-                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, tt, t2) & zirgoh.Rows(0).Item(1).ToString.Trim)
+                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, code_t, t2) & zirgoh.Rows(0).Item(1).ToString.Trim)
                         Else
-                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, tt, t2) & goroh.ToString.Trim & zirgoroh.ToString.Trim)
+                            com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, code_t, t2) & goroh.ToString.Trim & zirgoroh.ToString.Trim)
                         End If
                         com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", Trim(zirgoh.Rows(0).Item(0).ToString))
                     Else
-                        com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, tt, t2))
+                        com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, code_t, t2))
                         com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", "")
                     End If
                 Else
-                    com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, tt, t2))
+                    com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@code_h_m", farm.code_hasab(code_g, code_k, code_m, code_t, t2))
                     com_sanad2_zir_As_Pardakht_HogogM.Parameters.AddWithValue("@name_h_m", "")
                 End If
 
