@@ -647,7 +647,6 @@ Public Class DateFunction
     End Function
 
     Public Shared Function Adad(ByVal Number As Double) As String
-        Dim Temp As String
         Dim Ok As Boolean
         Dim i As Byte
         Dim namak(4) As Double
