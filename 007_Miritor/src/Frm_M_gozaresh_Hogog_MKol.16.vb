@@ -10,7 +10,6 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         Try
-            Dim dt As DataTable
             If DataGridView1.Rows.Count > 2 Then
                 Try
                     ' dshame is shared by both all-staff prints, so fish_hogog is emptied before
@@ -153,7 +152,6 @@ Partial Public Class Frm_M_gozaresh_Hogog_MKol
 
     Private Sub همهپرسنلبدوناضافهکاریToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles همهپرسنلبدوناضافهکاریToolStripMenuItem.Click
         Try
-            Dim dt As DataTable
             If DataGridView1.Rows.Count > 2 Then
                 Try
                     dshame.Tables("fish_hogog").Rows.Clear()
