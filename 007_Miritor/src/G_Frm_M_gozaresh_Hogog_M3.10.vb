@@ -33,8 +33,6 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Dim roz, sa, de, one_hour_kar As Integer
         Dim sum_saat_kar, sum_saat_kar_ch As Double
         Dim y_col, mosavage_col As Integer
-        Dim x2 As Integer
-        Dim sum_chenj_saat As Double
         Dim dt_mabmande As Data.DataTable
         Dim Mabmandeh As Double
 
@@ -300,8 +298,6 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         fish.SetParameterValue("MashmolMaliyat", o)
         'begin mande
         Dim dt_sanad As New Data.DataTable
-        Dim code_g As String
-        Dim sum_hesab As Double
 
         Mabmandeh = 0
         Try
