@@ -166,20 +166,20 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                 " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   order by olaviat  ", ClsFunction.DataType.DataTable)
             NameMazaya = ""
             If Dt_mazaya_moarefi_shode.Rows.Count > 0 Then
-                Dim sss1 As Integer = 0
-                While sss1 <= Dt_mazaya_moarefi_shode.Rows.Count - 1
+                Dim radif_mazaya As Integer = 0
+                While radif_mazaya <= Dt_mazaya_moarefi_shode.Rows.Count - 1
                     If NameMazaya = "" Then
-                        NameMazaya = "N'" & Trim(Dt_mazaya_moarefi_shode.Rows(sss1)("name_mazaya").ToString) & "'"
+                        NameMazaya = "N'" & Trim(Dt_mazaya_moarefi_shode.Rows(radif_mazaya)("name_mazaya").ToString) & "'"
                     Else
-                        NameMazaya = NameMazaya & ",N'" & Trim(Dt_mazaya_moarefi_shode.Rows(sss1)("name_mazaya").ToString) & "'"
+                        NameMazaya = NameMazaya & ",N'" & Trim(Dt_mazaya_moarefi_shode.Rows(radif_mazaya)("name_mazaya").ToString) & "'"
                     End If
-                    DataGridView1.Columns.Add("M" & i, Trim(Dt_mazaya_moarefi_shode.Rows(sss1)("name_mazaya").ToString))
+                    DataGridView1.Columns.Add("M" & i, Trim(Dt_mazaya_moarefi_shode.Rows(radif_mazaya)("name_mazaya").ToString))
                     CType(DataGridView1.Columns("M" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                     DataGridView1.Columns("M" & i).DefaultCellStyle.Format = "N0"
                     DataGridView1.Columns("M" & i).SortMode = DataGridViewColumnSortMode.NotSortable
 
                     i += 1
-                    sss1 += 1
+                    radif_mazaya += 1
                 End While
             End If
         Else
