@@ -217,17 +217,17 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                              "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' "
             End With
             If DtgerohMoshakhsat.DefaultView.Count > 0 Then
-                Dim sss1 As Integer = 0
+                Dim radif_mahane As Integer = 0
 
-                While sss1 <= DtgerohMoshakhsat.DefaultView.Count - 1
+                While radif_mahane <= DtgerohMoshakhsat.DefaultView.Count - 1
                     If set_narmafzar.NoeMali = 3 Then
-                        If Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString) <> "ماموریت با بیتوته" And Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString) <> "ماموریت بدون بیتوته" Then
+                        If Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString) <> "ماموریت با بیتوته" And Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString) <> "ماموریت بدون بیتوته" Then
 
-                            DataGridView1.Columns.Add("M" & i, Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString))
+                            DataGridView1.Columns.Add("M" & i, Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString))
                             CType(DataGridView1.Columns("M" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                             DataGridView1.Columns("M" & i).DefaultCellStyle.Format = "N0"
-                            DataGridView1.Rows(0).Cells(i).Value = Val(DtgerohMoshakhsat.DefaultView(sss1)(0).ToString)
-                            If Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString) = "کارکرد موثر" Then
+                            DataGridView1.Rows(0).Cells(i).Value = Val(DtgerohMoshakhsat.DefaultView(radif_mahane)(0).ToString)
+                            If Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString) = "کارکرد موثر" Then
                                 column_karkard_moaser = "M" & i
                                 DataGridView1.Columns("M" & i).DefaultCellStyle.Format = "N2"
                             End If
@@ -235,12 +235,12 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                             i += 1
                         End If
                     Else
-                        If Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString) <> "هزینه سفر" Then
-                            DataGridView1.Columns.Add("M" & i, Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString))
+                        If Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString) <> "هزینه سفر" Then
+                            DataGridView1.Columns.Add("M" & i, Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString))
                             CType(DataGridView1.Columns("M" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                             DataGridView1.Columns("M" & i).DefaultCellStyle.Format = "N0"
-                            DataGridView1.Rows(0).Cells(i).Value = Val(DtgerohMoshakhsat.DefaultView(sss1)(0).ToString)
-                            If Trim(DtgerohMoshakhsat.DefaultView(sss1)(11).ToString) = "کارکرد موثر" Then
+                            DataGridView1.Rows(0).Cells(i).Value = Val(DtgerohMoshakhsat.DefaultView(radif_mahane)(0).ToString)
+                            If Trim(DtgerohMoshakhsat.DefaultView(radif_mahane)(11).ToString) = "کارکرد موثر" Then
                                 column_karkard_moaser = "M" & i
                                 DataGridView1.Columns("M" & i).DefaultCellStyle.Format = "N2"
                             End If
@@ -249,7 +249,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                         End If
 
                     End If
-                    sss1 += 1
+                    radif_mahane += 1
                 End While
             End If
         End If
