@@ -356,15 +356,15 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                              "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   "
         End With
         If dt_kosorati_siml.DefaultView.Count > 0 Then
-            Dim sss4 As Integer = 0
-            While sss4 <= dt_kosorati_siml.DefaultView.Count - 1
-                DataGridView1.Columns.Add("o" & i, Trim(dt_kosorati_siml.DefaultView(sss4)(11).ToString))
+            Dim radif_kosorat As Integer = 0
+            While radif_kosorat <= dt_kosorati_siml.DefaultView.Count - 1
+                DataGridView1.Columns.Add("o" & i, Trim(dt_kosorati_siml.DefaultView(radif_kosorat)(11).ToString))
                 CType(DataGridView1.Columns("o" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                 DataGridView1.Columns("o" & i).DefaultCellStyle.Format = "N0"
-                DataGridView1.Rows(0).Cells(i).Value = Val(dt_kosorati_siml.DefaultView(sss4)(0).ToString)
+                DataGridView1.Rows(0).Cells(i).Value = Val(dt_kosorati_siml.DefaultView(radif_kosorat)(0).ToString)
                 DataGridView1.Columns("o" & i).SortMode = DataGridViewColumnSortMode.NotSortable
                 i += 1
-                sss4 += 1
+                radif_kosorat += 1
             End While
         End If
 
