@@ -374,14 +374,14 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
 
         Dim [cstr] As String = ""
         If G_Frm_M_gozaresh_Hogog01a.Visible = True Then
-            Dim sss17 As Integer = 0
-            While sss17 <= G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows.Count - 1
+            Dim radif_personel As Integer = 0
+            While radif_personel <= G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows.Count - 1
                 If [cstr] = "" Then
-                    [cstr] = Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(sss17).Cells(0).Value.ToString)
+                    [cstr] = Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(radif_personel).Cells(0).Value.ToString)
                 Else
-                    [cstr] += "," & Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(sss17).Cells(0).Value.ToString)
+                    [cstr] += "," & Trim(G_Frm_M_gozaresh_Hogog01a.DataGridView2.Rows(radif_personel).Cells(0).Value.ToString)
                 End If
-                sss17 += 1
+                radif_personel += 1
             End While
         End If
         If F_Frm_Ev_Etelaate_Mahane_Fardi2.Visible = True Then
