@@ -397,32 +397,32 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                                                " and geyre_faal<>'1' and  code_estekhdam='" & Val(code_estakhdam) & "'" & _
                                               "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  and code_girande in " & [cstr] & "  ", ClsFunction.DataType.DataTable)
         If dt_vam_tashilat.Rows.Count > 0 Then
-            Dim sss10 As Integer = 0
-            While sss10 <= dt_vam_tashilat.DefaultView.Count - 1
-                DataGridView1.Columns.Add("vam" & i, Trim(dt_vam_tashilat.DefaultView(sss10)(1).ToString))
+            Dim radif_vam As Integer = 0
+            While radif_vam <= dt_vam_tashilat.DefaultView.Count - 1
+                DataGridView1.Columns.Add("vam" & i, Trim(dt_vam_tashilat.DefaultView(radif_vam)(1).ToString))
                 CType(DataGridView1.Columns("vam" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                 DataGridView1.Columns("vam" & i).DefaultCellStyle.Format = "N0"
-                DataGridView1.Rows(0).Cells(i).Value = Val(dt_vam_tashilat.DefaultView(sss10)(0).ToString)
+                DataGridView1.Rows(0).Cells(i).Value = Val(dt_vam_tashilat.DefaultView(radif_vam)(0).ToString)
                 i += 1
-                sss10 += 1
+                radif_vam += 1
             End While
         End If
 
         dt_vam_tashilat = objDbfunctions.FunQry("select olaviat,name_vam from p_av_moarefi_vam order by  olaviat  ", ClsFunction.DataType.DataTable)
         If dt_vam_tashilat.Rows.Count > 0 Then
-            Dim sss10 As Integer = 0
-            While sss10 <= dt_vam_tashilat.DefaultView.Count - 1
+            Dim radif_vam As Integer = 0
+            While radif_vam <= dt_vam_tashilat.DefaultView.Count - 1
                 Try
-                    DataGridView1.Columns.Add("o" & i, Trim(dt_vam_tashilat.DefaultView(sss10)(1).ToString))
+                    DataGridView1.Columns.Add("o" & i, Trim(dt_vam_tashilat.DefaultView(radif_vam)(1).ToString))
                     CType(DataGridView1.Columns("o" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
                     DataGridView1.Columns("o" & i).DefaultCellStyle.Format = "N0"
-                    DataGridView1.Rows(0).Cells(i).Value = Val(dt_vam_tashilat.DefaultView(sss10)(0).ToString)
+                    DataGridView1.Rows(0).Cells(i).Value = Val(dt_vam_tashilat.DefaultView(radif_vam)(0).ToString)
                     DataGridView1.Columns("o" & i).SortMode = DataGridViewColumnSortMode.NotSortable
                 Catch ex As Exception
                 End Try
 
                 i += 1
-                sss10 += 1
+                radif_vam += 1
             End While
         End If
         DataGridView1.Columns.Add("sum_moavage_k", "معوقه")
