@@ -472,17 +472,17 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                              "      and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   "
         End With
         If tahodatt.DefaultView.Count > 0 Then
-            Dim sss5 As Integer = 0
-            While sss5 <= tahodatt.DefaultView.Count - 1
+            Dim radif_taahodat As Integer = 0
+            While radif_taahodat <= tahodatt.DefaultView.Count - 1
 
 
-                DataGridView1.Columns.Add("t" & i, Trim(tahodatt.DefaultView(sss5)(11).ToString))
+                DataGridView1.Columns.Add("t" & i, Trim(tahodatt.DefaultView(radif_taahodat)(11).ToString))
                 CType(DataGridView1.Columns("t" & i), DataGridViewTextBoxColumn).MaxInputLength = 10
-                DataGridView1.Rows(0).Cells(i).Value = Val(tahodatt.DefaultView(sss5)(0).ToString)
+                DataGridView1.Rows(0).Cells(i).Value = Val(tahodatt.DefaultView(radif_taahodat)(0).ToString)
                 DataGridView1.Columns("t" & i).DefaultCellStyle.Format = "N0"
                 DataGridView1.Columns("t" & i).SortMode = DataGridViewColumnSortMode.NotSortable
                 i += 1
-                sss5 += 1
+                radif_taahodat += 1
             End While
         End If
         DataGridView1.Columns.Add("tMalaliyatKarkonan", "مالیات - معافیت کارکنان")
