@@ -3,8 +3,8 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
 
     Private Sub F_Frm_Ev_Ahkam_Sayer_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         CheckBx1.Visible = True
-        Dim k93 As New DataTable
-        k93 = objDbfunctions.FunQry("select   " _
+        Dim dt_sayer As New DataTable
+        dt_sayer = objDbfunctions.FunQry("select   " _
                                     & "shomare_parvande, shomare_shobe_daraye, name_shobe_daraye, code_gorohe_maliati, name_gorohe_maliati, code_kargah, " _
                                     & "  shomare_shobe_taminajtamai, name_shobe_taminajtamai, shomare_bimetaminejtemai, code_bimedarmani, code_shobe_bimedarmani, " _
                                     & " name_shobe_bimedarmani, shomare_bimedarmani, code_bimebazneshastagi, shomare_shobe_bimebazneshastagi, " _
@@ -14,8 +14,8 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
                                     & " from p_Ev_Ahkam_Sayer_show where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "'  and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
 
 
-        If k93.Rows.Count < 1 Then
-            k93 = objDbfunctions.FunQry("select   " _
+        If dt_sayer.Rows.Count < 1 Then
+            dt_sayer = objDbfunctions.FunQry("select   " _
                                         & "shomare_parvande, shomare_shobe_daraye, name_shobe_daraye, code_gorohe_maliati, name_gorohe_maliati, code_kargah, " _
                                         & "  shomare_shobe_taminajtamai, name_shobe_taminajtamai, shomare_bimetaminejtemai, code_bimedarmani, code_shobe_bimedarmani, " _
                                         & " name_shobe_bimedarmani, shomare_bimedarmani, code_bimebazneshastagi, shomare_shobe_bimebazneshastagi, " _
@@ -23,37 +23,37 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
                                         & " shomare_bimedana, code_bimealborz, shomare_shobe_bimealborz, name_shobe_bimealborz, shomare_bimealborz, sabt, flag," _
                                         & "chek_taminejtemai, chek_bimedarmani, chek_bimebazneshastagi, chek_darayi,chek_takmili,chek_omr,mafiattakmili,mafiatomr" _
                                         & " from p_Ev_Ahkam_Sayer_show where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and sh_hokm in (select max(sh_hokm)   from p_Ev_Ahkam_Sayer_show where code_p=N'" & Replace(Trim(t1.Text), "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )  ", ClsFunction.DataType.DataTable)
-            If k93.Rows.Count > 0 Then
+            If dt_sayer.Rows.Count > 0 Then
                 If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات از حکم قبلی در صورت وجود کپی شوند؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign) = Windows.Forms.DialogResult.No Then
-                    k93.Rows.Clear()
+                    dt_sayer.Rows.Clear()
                 End If
             End If
         End If
-        If k93.Rows.Count > 0 Then
+        If dt_sayer.Rows.Count > 0 Then
             Try
 
 
-                c1.Checked = CBool(k93.Rows(0)("chek_darayi"))
+                c1.Checked = CBool(dt_sayer.Rows(0)("chek_darayi"))
 
             Catch ex As Exception
 
             End Try
-            sh_parvande = Trim(k93.Rows(0).Item(0).ToString)
-            t3.Text = Trim(k93.Rows(0).Item(1).ToString)
-            t4.Text = Trim(k93.Rows(0).Item(2).ToString)
-            t5.Text = Trim(k93.Rows(0).Item(3).ToString)
-            t6.Text = Trim(k93.Rows(0).Item(4).ToString)
+            sh_parvande = Trim(dt_sayer.Rows(0).Item(0).ToString)
+            t3.Text = Trim(dt_sayer.Rows(0).Item(1).ToString)
+            t4.Text = Trim(dt_sayer.Rows(0).Item(2).ToString)
+            t5.Text = Trim(dt_sayer.Rows(0).Item(3).ToString)
+            t6.Text = Trim(dt_sayer.Rows(0).Item(4).ToString)
 
             Try
 
 
-                c2.Checked = CBool(k93.Rows(0)("chek_taminejtemai"))
+                c2.Checked = CBool(dt_sayer.Rows(0)("chek_taminejtemai"))
 
             Catch ex As Exception
 
             End Try
 
-            code_kargah = Trim(k93.Rows(0).Item(5).ToString)
+            code_kargah = Trim(dt_sayer.Rows(0).Item(5).ToString)
 
             Dim kargah = New DataTable
             kargah = objDbfunctions.FunQry(" select shomare_kargah,name_kargah from p_kargah where code_kargah='" & Replace(code_kargah, "'", "''") & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
@@ -69,66 +69,66 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
             End Try
 
 
-            t9.Text = Trim(k93.Rows(0).Item(8).ToString)
+            t9.Text = Trim(dt_sayer.Rows(0).Item(8).ToString)
 
             Try
 
 
-                c3.Checked = CBool(k93.Rows(0)("chek_bimedarmani"))
+                c3.Checked = CBool(dt_sayer.Rows(0)("chek_bimedarmani"))
 
             Catch ex As Exception
 
             End Try
 
-            code_sazman_bimedarmani = CInt(Val(k93.Rows(0).Item(9).ToString))
-            t10.Text = Trim(k93.Rows(0).Item(10).ToString)
-            t11.Text = Trim(k93.Rows(0).Item(11).ToString)
-            t12.Text = Trim(k93.Rows(0).Item(12).ToString)
+            code_sazman_bimedarmani = CInt(Val(dt_sayer.Rows(0).Item(9).ToString))
+            t10.Text = Trim(dt_sayer.Rows(0).Item(10).ToString)
+            t11.Text = Trim(dt_sayer.Rows(0).Item(11).ToString)
+            t12.Text = Trim(dt_sayer.Rows(0).Item(12).ToString)
 
             Try
 
 
-                c4.Checked = CBool(k93.Rows(0)("chek_bimebazneshastagi"))
+                c4.Checked = CBool(dt_sayer.Rows(0)("chek_bimebazneshastagi"))
 
             Catch ex As Exception
 
             End Try
-            code_sazman_bimebazneshastagi = CInt(Val(k93.Rows(0).Item(13).ToString))
-            t13.Text = Trim(k93.Rows(0).Item(14).ToString)
-            t14.Text = Trim(k93.Rows(0).Item(15).ToString)
-            t15.Text = Trim(k93.Rows(0).Item(16).ToString)
+            code_sazman_bimebazneshastagi = CInt(Val(dt_sayer.Rows(0).Item(13).ToString))
+            t13.Text = Trim(dt_sayer.Rows(0).Item(14).ToString)
+            t14.Text = Trim(dt_sayer.Rows(0).Item(15).ToString)
+            t15.Text = Trim(dt_sayer.Rows(0).Item(16).ToString)
             Try
 
 
-                c5.Checked = CBool(k93.Rows(0)("chek_takmili"))
+                c5.Checked = CBool(dt_sayer.Rows(0)("chek_takmili"))
 
             Catch ex As Exception
 
             End Try
 
-            code_sazman_bimedana = CInt(Val(k93.Rows(0).Item(17).ToString))
+            code_sazman_bimedana = CInt(Val(dt_sayer.Rows(0).Item(17).ToString))
 
-            t16.Text = Trim(k93.Rows(0).Item(18).ToString)
-            t17.Text = Trim(k93.Rows(0).Item(19).ToString)
-            t18.Text = Trim(k93.Rows(0).Item(20).ToString)
+            t16.Text = Trim(dt_sayer.Rows(0).Item(18).ToString)
+            t17.Text = Trim(dt_sayer.Rows(0).Item(19).ToString)
+            t18.Text = Trim(dt_sayer.Rows(0).Item(20).ToString)
 
-            Co1.SelectedIndex = CInt(Val(k93.Rows(0)("mafiattakmili").ToString))
+            Co1.SelectedIndex = CInt(Val(dt_sayer.Rows(0)("mafiattakmili").ToString))
 
 
             Try
 
 
-                c6.Checked = CBool(k93.Rows(0)("chek_omr"))
+                c6.Checked = CBool(dt_sayer.Rows(0)("chek_omr"))
 
             Catch ex As Exception
 
             End Try
-            code_sazman_bimealborz = CInt(Val(k93.Rows(0).Item(21).ToString))
-            t19.Text = Trim(k93.Rows(0).Item(22).ToString)
+            code_sazman_bimealborz = CInt(Val(dt_sayer.Rows(0).Item(21).ToString))
+            t19.Text = Trim(dt_sayer.Rows(0).Item(22).ToString)
 
-            t20.Text = Trim(k93.Rows(0).Item(23).ToString)
-            t21.Text = Trim(k93.Rows(0).Item(24).ToString)
-            Co2.SelectedIndex = CInt(Val(k93.Rows(0)("mafiatomr").ToString))
+            t20.Text = Trim(dt_sayer.Rows(0).Item(23).ToString)
+            t21.Text = Trim(dt_sayer.Rows(0).Item(24).ToString)
+            Co2.SelectedIndex = CInt(Val(dt_sayer.Rows(0)("mafiatomr").ToString))
 
 
             Dim mafiat = New DataTable
