@@ -160,9 +160,9 @@ Partial Public Class F_Frm_Ev_Ahkam_Sayer
         End If
         set_sabt()
         CheckBx1.Checked = True
-        Dim k94 As New DataTable
-        k94 = objDbfunctions.FunQry("select sabt, flag from p_Ev_Ahkam_Sayer where Pasandaz='1' and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
-        If k94.Rows.Count < 1 Then
+        Dim dt_pasandaz As New DataTable
+        dt_pasandaz = objDbfunctions.FunQry("select sabt, flag from p_Ev_Ahkam_Sayer where Pasandaz='1' and  sh_hokm=N'" & Replace(sh_hokm, "'", "''") & "'     and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
+        If dt_pasandaz.Rows.Count < 1 Then
             CheckBx1.Checked = False
         End If
     End Sub
