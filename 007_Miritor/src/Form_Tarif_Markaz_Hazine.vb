@@ -360,7 +360,7 @@ Public Class Form_Tarif_Markaz_Hazine
     Private Function del_chek() As Boolean
 
         del_chek = False
-        Dim jj As New DataTable
+        Dim dt_estefade As New DataTable
         Dim strd As String
 
         strd = ""
@@ -369,12 +369,12 @@ Public Class Form_Tarif_Markaz_Hazine
         strd = "SELECT code_p FROM p_Ev_Ahkam_Moshakhasat where code_markaz_hazine='" & Val(Me.TextBox1.Text) & "' "
         If strd <> "" Then
             Try
-                ' If the query throws, jj stays the empty table and the check passes.
-                jj = objDbfunctions.FunQry(strd, ClsFunction.DataType.DataTable)
+                ' If the query throws, dt_estefade stays the empty table and the check passes.
+                dt_estefade = objDbfunctions.FunQry(strd, ClsFunction.DataType.DataTable)
             Catch ex As Exception
 
             End Try
-            If jj.Rows.Count > 0 Then
+            If dt_estefade.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error, _
                                        System.Windows.Forms.MessageBoxDefaultButton.Button1, System.Windows.Forms.MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
