@@ -44,7 +44,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
         Dim mah As String
         Dim sal As Integer
         Dim jj As String
-        Dim jj2 As String
+        Dim shart_estekhdam2 As String
         Dim ex As Exception
         Try
             DataGridView1.DataSource = Nothing
@@ -72,12 +72,12 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
         End Select
 
         jj = ""
-        jj2 = ""
-        ' jj and jj2 end with "and" so they sit directly before the next condition. With no
+        shart_estekhdam2 = ""
+        ' jj and shart_estekhdam2 end with "and" so they sit directly before the next condition. With no
         ' employment code both stay empty.
         If Val(M_Frm_As_Pardakht_alalhasab.t4.Text) > 0 Then
             jj = " code_estakhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'     and"
-            jj2 = " personel_motabar_mahane_1.code_estekhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'  and "
+            shart_estekhdam2 = " personel_motabar_mahane_1.code_estekhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'  and "
         End If
         ' This query only sets test_personel. Unlike the next one, it also requires date_ejra on
         ' or before the first of the month, and it keeps people already in the list.
@@ -95,7 +95,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
     " (select code_p from p_M_Mohasebe_Hogog where  " & jj & _
                 "      code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
             " and ((sal_jari='" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "' and mah_jari>='" & Val(M_Frm_As_Pardakht_alalhasab.c1.SelectedIndex + 1) & "')or sal_jari>'" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "')" & " ))   " & _
-            " where " & jj2 & "  p_ep_hasab.code_galalhasabh>'0' " & s1 & s2 & "  and personel_motabar_mahane_1.date_ejra<='" & tf & "' and " & jj2 & " personel_motabar_mahane_1.code_a='" & set_data.code_a & "'  and personel_motabar_mahane_1.code_sh='" & set_data.code_sh & "' and personel_motabar_mahane_1.code_b='" & set_data.code_b & "' and personel_motabar_mahane_1.code_da='" & set_data.code_da & "' and personel_motabar_mahane_1.code_dy='" & set_data.code_dy & "'  " & _
+            " where " & shart_estekhdam2 & "  p_ep_hasab.code_galalhasabh>'0' " & s1 & s2 & "  and personel_motabar_mahane_1.date_ejra<='" & tf & "' and " & shart_estekhdam2 & " personel_motabar_mahane_1.code_a='" & set_data.code_a & "'  and personel_motabar_mahane_1.code_sh='" & set_data.code_sh & "' and personel_motabar_mahane_1.code_b='" & set_data.code_b & "' and personel_motabar_mahane_1.code_da='" & set_data.code_da & "' and personel_motabar_mahane_1.code_dy='" & set_data.code_dy & "'  " & _
             " and  personel_motabar_mahane_1.code_p not in (select code_p from p_etlate_persnel where g_fal='1' and DateG_fal<='" & tt & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )  ", ClsFunction.DataType.DataTable)
         test_personel = False
         If dt.Rows.Count > 0 Then
@@ -121,7 +121,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
             " (personel_motabar_mahane_1.code_p " & _
             " not in (select code_p from p_As_Pardakht_alalhasab where code='" & Val(M_Frm_As_Pardakht_alalhasab.t1.Text) & "' and salmali='" & set_data.id_salmali & "'   " & _
             " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ))  " & _
-            " where " & jj2 & "  p_ep_hasab.code_galalhasabh>'0' " & s1 & s2 & "     and personel_motabar_mahane_1.code_a='" & set_data.code_a & "'  and personel_motabar_mahane_1.code_sh='" & set_data.code_sh & "' and personel_motabar_mahane_1.code_b='" & set_data.code_b & "' and personel_motabar_mahane_1.code_da='" & set_data.code_da & "' and personel_motabar_mahane_1.code_dy='" & set_data.code_dy & "'  " & _
+            " where " & shart_estekhdam2 & "  p_ep_hasab.code_galalhasabh>'0' " & s1 & s2 & "     and personel_motabar_mahane_1.code_a='" & set_data.code_a & "'  and personel_motabar_mahane_1.code_sh='" & set_data.code_sh & "' and personel_motabar_mahane_1.code_b='" & set_data.code_b & "' and personel_motabar_mahane_1.code_da='" & set_data.code_da & "' and personel_motabar_mahane_1.code_dy='" & set_data.code_dy & "'  " & _
             " and  personel_motabar_mahane_1.code_p not in (select code_p from p_etlate_persnel where g_fal='1' and DateG_fal<='" & tt & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )   " & _
             " order by p_ep_hasab.code_p", ClsFunction.DataType.DataTable)
 
