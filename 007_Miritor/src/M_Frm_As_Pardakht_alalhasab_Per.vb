@@ -43,7 +43,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
         Dim dt As New DataTable
         Dim mah As String
         Dim sal As Integer
-        Dim jj As String
+        Dim shart_estekhdam As String
         Dim shart_estekhdam2 As String
         Dim ex As Exception
         Try
@@ -71,12 +71,12 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
                 tt = Trim(Trim(sal.ToString) & "/" & Trim(mah.ToString) & "/" & "30")
         End Select
 
-        jj = ""
+        shart_estekhdam = ""
         shart_estekhdam2 = ""
-        ' jj and shart_estekhdam2 end with "and" so they sit directly before the next condition. With no
+        ' shart_estekhdam and shart_estekhdam2 end with "and" so they sit directly before the next condition. With no
         ' employment code both stay empty.
         If Val(M_Frm_As_Pardakht_alalhasab.t4.Text) > 0 Then
-            jj = " code_estakhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'     and"
+            shart_estekhdam = " code_estakhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'     and"
             shart_estekhdam2 = " personel_motabar_mahane_1.code_estekhdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'  and "
         End If
         ' This query only sets test_personel. Unlike the next one, it also requires date_ejra on
@@ -92,7 +92,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
     " code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
     " ) " & _
     " ) and (personel_motabar_mahane_1.code_p not in " & _
-    " (select code_p from p_M_Mohasebe_Hogog where  " & jj & _
+    " (select code_p from p_M_Mohasebe_Hogog where  " & shart_estekhdam & _
                 "      code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
             " and ((sal_jari='" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "' and mah_jari>='" & Val(M_Frm_As_Pardakht_alalhasab.c1.SelectedIndex + 1) & "')or sal_jari>'" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "')" & " ))   " & _
             " where " & shart_estekhdam2 & "  p_ep_hasab.code_galalhasabh>'0' " & s1 & s2 & "  and personel_motabar_mahane_1.date_ejra<='" & tf & "' and " & shart_estekhdam2 & " personel_motabar_mahane_1.code_a='" & set_data.code_a & "'  and personel_motabar_mahane_1.code_sh='" & set_data.code_sh & "' and personel_motabar_mahane_1.code_b='" & set_data.code_b & "' and personel_motabar_mahane_1.code_da='" & set_data.code_da & "' and personel_motabar_mahane_1.code_dy='" & set_data.code_dy & "'  " & _
@@ -114,7 +114,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
     "   and  code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & _
     " ) " & _
     " ) and (personel_motabar_mahane_1.code_p not in " & _
-    " (select code_p from p_M_Mohasebe_Hogog where  " & jj & _
+    " (select code_p from p_M_Mohasebe_Hogog where  " & shart_estekhdam & _
                 " code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' " & _
            "   and ((sal_jari='" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "' and mah_jari>='" & Val(M_Frm_As_Pardakht_alalhasab.c1.SelectedIndex + 1) & "')" & _
             "or sal_jari>'" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & "')" & " ))  and " & _
@@ -156,7 +156,7 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
     ''' </summary>
     Private Sub dg2_show()
         Dim dt As New DataTable
-        Dim jj As String
+        Dim shart_estekhdam As String
         Dim ex As Exception
         Dim jam As Double
         Try
@@ -165,13 +165,13 @@ Public Class M_Frm_As_Pardakht_alalhasab_Per
         Catch ex
             Exit Sub
         End Try
-        jj = ""
+        shart_estekhdam = ""
         If Val(M_Frm_As_Pardakht_alalhasab.t4.Text) > 0 Then
-            jj = " code_estakdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'     and"
+            shart_estekhdam = " code_estakdam='" & Val(M_Frm_As_Pardakht_alalhasab.t4.Text) & "'     and"
         End If
         ' The blank before several closing quotes does not change the match. SQL Server ignores
         ' trailing blanks in string equality and when converting text to a number.
-        dt = objDbfunctions.FunQry("SELECT     code_p, name_p ,family_p,code_h,name_h,code_g,code_k,code_m,code_t,mabalg_joze  FROM   p_As_Pardakht_alalhasab_show  where  " & jj & _
+        dt = objDbfunctions.FunQry("SELECT     code_p, name_p ,family_p,code_h,name_h,code_g,code_k,code_m,code_t,mabalg_joze  FROM   p_As_Pardakht_alalhasab_show  where  " & shart_estekhdam & _
         "   sal='" & Val(M_Frm_As_Pardakht_alalhasab.t6.Text) & " ' and  mah='" & Val(M_Frm_As_Pardakht_alalhasab.c1.SelectedIndex) + 1 & " '" & " and   code='" & Val(M_Frm_As_Pardakht_alalhasab.t1.Text) & " '     and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and   salmali='" & set_data.id_salmali & " ' " & s3 & s4 & _
         "  GROUP BY code_p, name_p ,family_p,code_h,name_h,code_g,code_k,code_m,code_t,mabalg_joze", ClsFunction.DataType.DataTable)
 
