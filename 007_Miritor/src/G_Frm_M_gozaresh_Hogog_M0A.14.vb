@@ -133,7 +133,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                     kosoratS = 1
                     taahodatS = 1
                     If dt.Rows.Count > 0 Then
-                        Dim tempdyrominute As New DataTable
+                        Dim dt_mahane As New DataTable
                         For rw As Integer = 0 To dt.Rows.Count - 1
                             Dim Sharrouz As Integer = 0
                             Dim Ssa3at As Integer = 0
@@ -165,24 +165,24 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M0A
                             da_mahane.SelectCommand.Parameters.AddWithValue("@code_dy", code_dy)
                             ' A fresh table per work type keeps rows from an earlier type out of
                             ' this type's figures.
-                            tempdyrominute = New DataTable
-                            da_mahane.Fill(tempdyrominute)
-                            If tempdyrominute.Rows.Count > 0 Then
-                                For rw2 As Integer = 0 To tempdyrominute.Rows.Count - 1
+                            dt_mahane = New DataTable
+                            da_mahane.Fill(dt_mahane)
+                            If dt_mahane.Rows.Count > 0 Then
+                                For rw2 As Integer = 0 To dt_mahane.Rows.Count - 1
                                     ' The stored name decides which unit a figure fills: day or
                                     ' case counts, hours or minutes. If several rows carry the
                                     ' same unit, the later row wins.
-                                    If InStr(tempdyrominute.Rows(rw2)(0).ToString, "روز") Then
-                                        Sharrouz = Val(tempdyrominute.Rows(rw2)(1).ToString)
+                                    If InStr(dt_mahane.Rows(rw2)(0).ToString, "روز") Then
+                                        Sharrouz = Val(dt_mahane.Rows(rw2)(1).ToString)
                                     End If
-                                    If InStr(tempdyrominute.Rows(rw2)(0).ToString, "مورد") Then
-                                        Sharrouz = Val(tempdyrominute.Rows(rw2)(1).ToString)
+                                    If InStr(dt_mahane.Rows(rw2)(0).ToString, "مورد") Then
+                                        Sharrouz = Val(dt_mahane.Rows(rw2)(1).ToString)
                                     End If
-                                    If InStr(tempdyrominute.Rows(rw2)(0).ToString, "ساعت") Then
-                                        Ssa3at = Val(tempdyrominute.Rows(rw2)(1).ToString)
+                                    If InStr(dt_mahane.Rows(rw2)(0).ToString, "ساعت") Then
+                                        Ssa3at = Val(dt_mahane.Rows(rw2)(1).ToString)
                                     End If
-                                    If InStr(tempdyrominute.Rows(rw2)(0).ToString, "دقیقه") Then
-                                        Sdaghighe = Val(tempdyrominute.Rows(rw2)(1).ToString)
+                                    If InStr(dt_mahane.Rows(rw2)(0).ToString, "دقیقه") Then
+                                        Sdaghighe = Val(dt_mahane.Rows(rw2)(1).ToString)
                                     End If
 
                                 Next
