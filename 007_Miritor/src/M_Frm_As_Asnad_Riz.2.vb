@@ -29,30 +29,30 @@ Partial Public Class M_Frm_As_Asnad_Riz
             End Select
 
             Dim dt_d As New DataTable
-            Dim tmpC1 As String = ""
+            Dim shart_karbar As String = ""
             Dim dtUser As New DataTable
             dtUser = objDbfunctions.FunQry_sys("select max(Sath) from UserD where    Id='" & code_karbar & "' and Sath>'0'  ", ClsFunction.DataType.DataTable)
             If dtUser.Rows.Count > 0 Then
                 If Val(dtUser.Rows(0).Item(0).ToString) = 5 Then
-                    tmpC1 = " and code_dy in( select  code_dy from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da and a.code_dy=code_dy  ) "
+                    shart_karbar = " and code_dy in( select  code_dy from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da and a.code_dy=code_dy  ) "
                 End If
                 If Val(dtUser.Rows(0).Item(0).ToString) = 4 Then
-                    tmpC1 = " and code_da in( select  code_da from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da   ) "
+                    shart_karbar = " and code_da in( select  code_da from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b and a.code_da=code_da   ) "
                 End If
                 If Val(dtUser.Rows(0).Item(0).ToString) = 3 Then
-                    tmpC1 = " and code_b in( select  code_b from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b    ) "
+                    shart_karbar = " and code_b in( select  code_b from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh and a.code_b=code_b    ) "
                 End If
                 If Val(dtUser.Rows(0).Item(0).ToString) = 2 Then
-                    tmpC1 = " and code_sh in( select  code_sh from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh   ) "
+                    shart_karbar = " and code_sh in( select  code_sh from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a and a.code_sh=code_sh   ) "
                 End If
                 If Val(dtUser.Rows(0).Item(0).ToString) = 1 Then
-                    tmpC1 = " and code_a in( select  code_a from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a   ) "
+                    shart_karbar = " and code_a in( select  code_a from Fensaro_SysAll.dbo.UserD where Id='" & code_karbar & "' and  a.code_a=code_a   ) "
                 End If
 
             End If
 
 
-            dt_d = objDbfunctions.FunQry("SELECT        code_a, code_sh, code_b, code_da, code_dy FROM            dehyari  as a  WHERE        (sabt = 1) " & tmpC1, ClsFunction.DataType.DataTable)
+            dt_d = objDbfunctions.FunQry("SELECT        code_a, code_sh, code_b, code_da, code_dy FROM            dehyari  as a  WHERE        (sabt = 1) " & shart_karbar, ClsFunction.DataType.DataTable)
 
             If dt_d.Rows.Count > 0 Then
                 Dim ij As Integer = 0
