@@ -3,10 +3,10 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
     Public Function sabtk() As Boolean
 
-        Dim tmpg As String = ""
+        Dim saved_tarikh As String = ""
         sabtk = False
 
-        tmpg = t4.Text
+        saved_tarikh = t4.Text
 
         If NoeMali = 3 Then '  IF MlAhazI mOOsesE MoNaseBati
 
@@ -112,7 +112,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
                             Call db_showmamoriyat()
                         End If
 
-                        t4.Text = tmpg
+                        t4.Text = saved_tarikh
                         If DataGridView2.Rows.Count > 1 Then
                             Dim i As Integer
                             Dim sumd As Double = 0
@@ -148,7 +148,7 @@ Partial Public Class M_Frm_As_Asnad_Riz
 
         End If
 
-        t4.Text = tmpg
+        t4.Text = saved_tarikh
         testsabtk = False
         sabtk = True
 
