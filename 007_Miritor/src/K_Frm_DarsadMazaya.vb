@@ -78,7 +78,6 @@ Public Class K_Frm_DarsadMazaya
         If Pmsgbox.ShowMessage(1, "آیا می خواهید اطلاعات فوق ثبت شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
 
-        Dim ss5 As Integer = Val(t1.Text)
         ' Idr is 0 after reset_reshte, and ids assigned below start at 1. So a zero Idr finds no
         ' row and leads to an insert, while an Idr taken from the grid leads to an update.
         dt = DirectCast(objDbfunctions.FunQry("SELECT NameMazaya FROM P_Ka_MazayaDarsad where Id='" & Val(Idr) & "'  ", ClsFunction.DataType.DataTable), DataTable)
