@@ -82,7 +82,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
             Dim dt As New DataTable
             ' Reads the fiscal-year start for id_salmali and the five organisation codes. Only the
             ' first row is used.
-            dt = CType(objDbfunctions.FunQry("select shoro FROM            p_sal_mali  where code='" & id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry("select shoro FROM            p_sal_mali  where code='" & id_salmali & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 shoro = dt.Rows(0)(0).ToString.Trim
             End If
