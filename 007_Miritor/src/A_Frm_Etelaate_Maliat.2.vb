@@ -34,7 +34,7 @@ Partial Public Class A_Frm_Etelaate_Maliat
 
     Private Function max_code_gorohe_maliati() As Integer
         Dim b As Integer
-        dt = DirectCast(objDbfunctions.FunQry("SELECT max(code_gorohe_maliati) as [max] FROM p_gorohe_maliati   where code_a='" & SqlText(set_data.code_a) & "'  and code_sh='" & SqlText(set_data.code_sh) & "' and code_b='" & SqlText(set_data.code_b) & "' and code_da='" & SqlText(set_data.code_da) & "' and code_dy='" & SqlText(set_data.code_dy) & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT max(code_gorohe_maliati) as [max] FROM p_gorohe_maliati   where code_a='" & SqlText(set_data.code_a) & "'  and code_sh='" & SqlText(set_data.code_sh) & "' and code_b='" & SqlText(set_data.code_b) & "' and code_da='" & SqlText(set_data.code_da) & "' and code_dy='" & SqlText(set_data.code_dy) & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             ' MAX over no matching rows still returns one row holding NULL, which Val reads as 0,
             ' so the first code in a new context is 1. For example, a max of 41 gives 42.
