@@ -12,7 +12,7 @@ Public Class K_Frm_DarsadMazaya
         End Try
         ' dt is also reused by sabt_reshte. The grid stays bound to whichever table was assigned
         ' last here.
-        dt = DirectCast(objDbfunctions.FunQry("SELECT * from P_Ka_MazayaDarsad   order by Id", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT * from P_Ka_MazayaDarsad   order by Id", ClsFunction.DataType.DataTable)
 
         '//////////////////////////////dataGrid//////////////////////////////////
         DataGridView1.AutoGenerateColumns = False
@@ -80,7 +80,7 @@ Public Class K_Frm_DarsadMazaya
 
         ' Idr is 0 after reset_reshte, and ids assigned below start at 1. So a zero Idr finds no
         ' row and leads to an insert, while an Idr taken from the grid leads to an update.
-        dt = DirectCast(objDbfunctions.FunQry("SELECT NameMazaya FROM P_Ka_MazayaDarsad where Id='" & Val(Idr) & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT NameMazaya FROM P_Ka_MazayaDarsad where Id='" & Val(Idr) & "'  ", ClsFunction.DataType.DataTable)
 
         Dim cmd As New SqlClient.SqlCommand
         cmd.Connection = ClsFunction.setcon()
@@ -90,7 +90,7 @@ Public Class K_Frm_DarsadMazaya
             Dim adp As New DataTable
             ' MAX over the whole table always returns one row. On an empty table its NULL becomes
             ' "" and Val gives 0, so the first id is 1.
-            adp = DirectCast(objDbfunctions.FunQry("SELECT MAX(Id) FROM P_Ka_MazayaDarsad  ", ClsFunction.DataType.DataTable), DataTable)
+            adp = objDbfunctions.FunQry("SELECT MAX(Id) FROM P_Ka_MazayaDarsad  ", ClsFunction.DataType.DataTable)
 
             If adp.Rows.Count > 0 Then
                 Idr = Val(adp.Rows(0).Item(0).ToString) + 1
