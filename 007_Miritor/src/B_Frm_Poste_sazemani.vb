@@ -32,7 +32,7 @@ Public Class B_Frm_Poste_sazemani
         Catch ex As Exception
             Return
         End Try
-        dt = CType(objDbfunctions.FunQry("SELECT code_post,name_post,vahed_sazemani,id,(select code from p_poste_sazemani where a.id=id and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )  as code from p_poste_sazemani_datagrid_show  as a where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_post", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_post,name_post,vahed_sazemani,id,(select code from p_poste_sazemani where a.id=id and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )  as code from p_poste_sazemani_datagrid_show  as a where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  " & s1 & " order by code_post", ClsFunction.DataType.DataTable)
         ' Columns are bound by index, in the order the designer adds them: Column2, Column3,
         ' Column1, Column4, Column5. Cells(0) is code_post and Cells(3) is id in dg_select, so
         ' reordering the designer columns changes what is read there.
@@ -59,7 +59,7 @@ Public Class B_Frm_Poste_sazemani
     ''' field.
     ''' </summary>
     Private Function max_code_post() As Integer
-        dt = CType(objDbfunctions.FunQry("SELECT max(code_post) as [max] FROM p_poste_sazemani  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT max(code_post) as [max] FROM p_poste_sazemani  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             max_code_post = Val(dt.Rows(0)(0).ToString) + 1
         Else : max_code_post = 1
@@ -97,11 +97,11 @@ Public Class B_Frm_Poste_sazemani
             TextBox6.Focus()
             Exit Sub
         End If
-        dt = CType(objDbfunctions.FunQry(" SELECT name_post FROM p_poste_sazemani where name_post = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry(" SELECT name_post FROM p_poste_sazemani where name_post = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
         ' For a new post the selected node is the parent; in edit mode it is the record itself.
         ' Either way it must still exist.
         If Not (TreeView1.SelectedNode Is Nothing) Then
-            dt = CType(objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "پست فوق توسط کاربر دیگری حذف شده است.لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 NewRootToolStripButton.Enabled = True
@@ -116,9 +116,9 @@ Public Class B_Frm_Poste_sazemani
         End If
         Dim code_post_ As Integer
         code_post_ = Val(TextBox1.Text)
-        dt = CType(objDbfunctions.FunQry(" SELECT name_post FROM p_poste_sazemani where name_post = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry(" SELECT name_post FROM p_poste_sazemani where name_post = N'" & Replace(Trim(TextBox2.Text), "'", "''") & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
         If Not (TreeView1.SelectedNode Is Nothing) Then
-            dt = CType(objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" SELECT id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, "واحد فوق توسط کاربر دیگری حذف شده است.لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 NewRootToolStripButton.Enabled = True
@@ -130,7 +130,7 @@ Public Class B_Frm_Poste_sazemani
         End If
         ' id_vahed_sazmani is 0 after a reset, which matches no unit row, so a unit must be picked
         ' again.
-        dt = CType(objDbfunctions.FunQry(" SELECT id FROM p_vahed_sazemani where id = '" & id_vahed_sazmani & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry(" SELECT id FROM p_vahed_sazemani where id = '" & id_vahed_sazmani & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, "واحد فوق توسط کاربر دیگری حذف شده است.لطفا مجددا اقدام نمائید", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -250,7 +250,7 @@ Public Class B_Frm_Poste_sazemani
         cmd = (" SELECT id_post FROM p_ep_sabege where id_post='" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   " & _
         "union SELECT code_post FROM p_Ev_Ahkam_Moshakhasat where code_post='" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ")
         If cmd <> "" Then
-            tav = CType(objDbfunctions.FunQry(cmd, ClsFunction.DataType.DataTable), DataTable)
+            tav = objDbfunctions.FunQry(cmd, ClsFunction.DataType.DataTable)
             If tav.Rows.Count > 0 Then
                 Pmsgbox.ShowMessage(1, "اطلاعات فوق استفاده شده و قابل حذف نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Function
@@ -270,7 +270,7 @@ Public Class B_Frm_Poste_sazemani
         If Trim(TextBox1.Text) = "" Then
             Exit Sub
         End If
-        dt = CType(objDbfunctions.FunQry("SELECT code_post FROM p_poste_sazemani where code_post ='" & Val(TextBox1.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_post FROM p_poste_sazemani where code_post ='" & Val(TextBox1.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " پست فوق موجود نمی باشد ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -282,7 +282,7 @@ Public Class B_Frm_Poste_sazemani
                 If (delete_chek()) = False Then
                     Exit Sub
                 End If
-                dt = CType(objDbfunctions.FunQry(" SELECT parentId FROM p_poste_sazemani  where parentId = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable), DataTable)
+                dt = objDbfunctions.FunQry(" SELECT parentId FROM p_poste_sazemani  where parentId = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
                 If dt.Rows.Count > 0 Then
                     Pmsgbox.ShowMessage(1, "ابتدا زیر شاخه ها را حذف كنيد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     reset_kol()
@@ -330,7 +330,7 @@ Public Class B_Frm_Poste_sazemani
         If Trim(TextBox1.Text) = "" Then
             Exit Sub
         End If
-        dt = CType(objDbfunctions.FunQry("SELECT code_post,id FROM p_poste_sazemani where code_post ='" & Val(TextBox1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_post,id FROM p_poste_sazemani where code_post ='" & Val(TextBox1.Text) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " اطلاعات فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             reset_kol()
@@ -355,7 +355,7 @@ Public Class B_Frm_Poste_sazemani
             reset_kol()
             Exit Sub
         End If
-        dt = CType(objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -363,7 +363,7 @@ Public Class B_Frm_Poste_sazemani
         If Pmsgbox.ShowMessage(1, " آیا می خواهید اطلاعات فوق اصلاح شود؟ ", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        dt = CType(objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry_sys(" select * from FrmFlagShow where FrmName='" & Me.Name.Trim & "'  and   CodeKarbar <>" & set_data.code_karbar & " and code =" & Val(TextBox1.Text) & " and salmali='0' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             Pmsgbox.ShowMessage(1, "اطلاعات فوق توسط کاربر " & Trim(dt.Rows(0)("NameKarbar").ToString) & " باز شده است", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -469,7 +469,7 @@ Public Class B_Frm_Poste_sazemani
     ''' </summary>
     Private Sub parent_select(ByVal id As Integer)
         Dim dt As New DataTable
-        dt = CType(objDbfunctions.FunQry("SELECT ParentId FROM p_poste_sazemani WHERE ParentId<>-1 and id = " & Val(id) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT ParentId FROM p_poste_sazemani WHERE ParentId<>-1 and id = " & Val(id) & "  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             path(i_path) = Trim(dt.Rows(0)(0).ToString)
             i_path = i_path + 1
@@ -481,7 +481,7 @@ Public Class B_Frm_Poste_sazemani
         Dim dt As New DataTable
         ' Roots (ParentId -1) sort first. Each child is attached by looking up keys from its root
         ' downward, so its ancestors' nodes must already be in the tree when its row is reached.
-        dt = CType(objDbfunctions.FunQry(" SELECT code_post,id,name_post,parentId,sath FROM p_poste_sazemani  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry(" SELECT code_post,id,name_post,parentId,sath FROM p_poste_sazemani  where code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'    ORDER BY  ParentId,Id ", ClsFunction.DataType.DataTable)
         ' A row whose parent is not in the tree yet waits for a later pass.
         Dim added(dt.Rows.Count - 1) As Boolean
         Dim progress As Boolean = True
@@ -593,7 +593,7 @@ Public Class B_Frm_Poste_sazemani
     ''' empties the fields and enables them for a new post.
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        dt = CType(objDbfunctions.FunQry("SELECT id_vahed,sharh,name_vahed,name_post,id,code from p_poste_sazemani_show where code_post='" & Val(TextBox1.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT id_vahed,sharh,name_vahed,name_post,id,code from p_poste_sazemani_show where code_post='" & Val(TextBox1.Text) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             id_vahed_sazmani = Val(dt.Rows(0)(0).ToString)
             TextBox3.Text = Trim(dt.Rows(0)(1).ToString)
@@ -734,7 +734,7 @@ Public Class B_Frm_Poste_sazemani
             Exit Sub
         End If
         ' The post may have been deleted by another user since the tree was built.
-        dt = CType(objDbfunctions.FunQry("select id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("select id FROM p_poste_sazemani where id = '" & Val(TreeView1.SelectedNode.Name) & "'   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'   ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, " پست فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             reset_kol()
@@ -848,7 +848,7 @@ Public Class B_Frm_Poste_sazemani
             If Not DataGridView1.CurrentRow.Selected Then
                 Exit Sub
             End If
-            dt = CType(objDbfunctions.FunQry("select code_post FROM p_poste_sazemani where code_post = '" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry("select code_post FROM p_poste_sazemani where code_post = '" & Val(DataGridView1.CurrentRow.Cells(0).Value.ToString) & "'  and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dt.Rows.Count < 1 Then
                 Pmsgbox.ShowMessage(1, " ردیف فوق توسط کاربر دیگری حذف شده است ", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 reset_kol()
