@@ -25,7 +25,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
 
         ' Both updates use the same set_data code filters, so only rows of the current set_data
         ' codes are touched.
-        dt = CType(objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt2 & _
+        dt = objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt2 & _
          "' " & _
         "  where name_karkard = N'" & SqlText(Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)) & "' and code_a='" & set_data.code_a & _
                                         "' " & _
@@ -33,9 +33,9 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                           "' and code_da='" & set_data.code_da & _
                                           "' and code_dy='" & set_data.code_dy & _
                                           "'   " _
-                   , ClsFunction.DataType.DataTable), DataTable)
+                   , ClsFunction.DataType.DataTable)
 
-        dt = CType(objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt1 & _
+        dt = objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt1 & _
           "'  " & _
          " where name_karkard = N'" & SqlText(Trim(DataGridView2.Rows(DataGridView2.CurrentCell.RowIndex - 1).Cells(0).Value.ToString)) & "' " & _
                                         " and code_a='" & set_data.code_a & _
@@ -44,7 +44,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                         "' and code_da='" & set_data.code_da & _
                                         "' and code_dy='" & set_data.code_dy & _
                                           "'  " _
-                   , ClsFunction.DataType.DataTable), DataTable)
+                   , ClsFunction.DataType.DataTable)
 
         ' The target position is taken before dg_show_karkard reloads the grid. Afterwards the
         ' selection is put one row up.
@@ -70,7 +70,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
         Dim txt1 As Integer = Val(DataGridView2.CurrentRow.Cells(1).Value.ToString)
         Dim txt2 As Integer = Val(DataGridView2.Rows(DataGridView2.CurrentCell.RowIndex + 1).Cells(1).Value.ToString)
 
-        dt = CType(objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt2 & _
+        dt = objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt2 & _
          "' " & _
         "  where name_karkard = N'" & SqlText(Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString)) & "' " & _
                                         " and code_a='" & set_data.code_a & _
@@ -79,9 +79,9 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                         "' and code_da='" & set_data.code_da & _
                                         "' and code_dy='" & set_data.code_dy & _
                                           "'  " _
-                   , ClsFunction.DataType.DataTable), DataTable)
+                   , ClsFunction.DataType.DataTable)
 
-        dt = CType(objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt1 & _
+        dt = objDbfunctions.FunQry("update p_av_karkard set olaviat='" & txt1 & _
           "'  " & _
          " where name_karkard = N'" & SqlText(Trim(DataGridView2.Rows(DataGridView2.CurrentCell.RowIndex + 1).Cells(0).Value.ToString)) & "' " & _
                                         " and code_a='" & set_data.code_a & _
@@ -90,7 +90,7 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                                         "' and code_da='" & set_data.code_da & _
                                         "' and code_dy='" & set_data.code_dy & _
                                           "'  " _
-                   , ClsFunction.DataType.DataTable), DataTable)
+                   , ClsFunction.DataType.DataTable)
 
         Dim index As Integer = DataGridView2.CurrentCell.RowIndex + 1
 
@@ -150,15 +150,15 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             Dim dt1 As New DataTable
             ' Finds salaries at or after the copied period. With salcopy 1400 and mahcopy 5, this
             ' matches year 1400 from month 5 on, and any later year.
-            dt1 = CType(objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where code_estakhdam in (" & str & ") and ((sal_jari='" & salcopy & "' and mah_jari>='" & mahcopy & "')or sal_jari>'" & salcopy & "')   " _
-                   , ClsFunction.DataType.DataTable), DataTable)
+            dt1 = objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where code_estakhdam in (" & str & ") and ((sal_jari='" & salcopy & "' and mah_jari>='" & mahcopy & "')or sal_jari>'" & salcopy & "')   " _
+                   , ClsFunction.DataType.DataTable)
             ' The salary check takes precedence, and the settings check runs only when no salaries
             ' were found. Every prompt exits on No before anything is written.
             If dt1.Rows.Count > 0 Then
                 If Pmsgbox.ShowMessage(1, "برای نوع استخدام انتخابی حقوق ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
             Else
-                dt1 = CType(objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardCopy) & "' and code_estekhdam in (" & str & ") and ((sale_sodor='" & salcopy & "' and mahe_sodor>='" & mahcopy & "')or sale_sodor>'" & salcopy & "')   " _
-                         , ClsFunction.DataType.DataTable), DataTable)
+                dt1 = objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardCopy) & "' and code_estekhdam in (" & str & ") and ((sale_sodor='" & salcopy & "' and mahe_sodor>='" & mahcopy & "')or sale_sodor>'" & salcopy & "')   " _
+                         , ClsFunction.DataType.DataTable)
                 If dt1.Rows.Count > 0 Then
                     If Pmsgbox.ShowMessage(1, "برای نوع استخدام انتخابی خصوصیات ثبت شده است آیا می خواهید جایگذاری انجام شود؟", "پیغام", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly) = Windows.Forms.DialogResult.No Then Exit Sub
                 Else
@@ -172,21 +172,21 @@ Partial Public Class D_Frm_Av_Marefi_karkard
                 If DataGridView3.Rows(i).Cells(3).Value = True Then
                     ' The salary and settings checks are repeated per row, because each employment
                     ' type chooses its own insert form.
-                    dt_estekhdam = CType(objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where code_estakhdam ='" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "' and ((sal_jari='" & salcopy & "' and mah_jari>='" & mahcopy & "')or sal_jari>'" & salcopy & "')   " _
-                   , ClsFunction.DataType.DataTable), DataTable)
-                    dt_karkard = CType(objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardCopy) & "' and code_estekhdam ='" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "' and ((sale_sodor='" & salcopy & "' and mahe_sodor>='" & mahcopy & "')or sale_sodor>'" & salcopy & "')   " _
-                 , ClsFunction.DataType.DataTable), DataTable)
+                    dt_estekhdam = objDbfunctions.FunQry("select code_estakhdam from p_M_Mohasebe_Hogog where code_estakhdam ='" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "' and ((sal_jari='" & salcopy & "' and mah_jari>='" & mahcopy & "')or sal_jari>'" & salcopy & "')   " _
+                   , ClsFunction.DataType.DataTable)
+                    dt_karkard = objDbfunctions.FunQry("select code_estekhdam from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardCopy) & "' and code_estekhdam ='" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "' and ((sale_sodor='" & salcopy & "' and mahe_sodor>='" & mahcopy & "')or sale_sodor>'" & salcopy & "')   " _
+                 , ClsFunction.DataType.DataTable)
                     Dim Str_MakhfiKhosososiat As String = ""
                     ' The next code_makhfi is max + 1 per work-time name and employment code. With
                     ' no matching rows, max returns a single NULL, Val gives 0, and the code
                     ' becomes 1.
-                    dt1 = CType(objDbfunctions.FunQry("SELECT max(code_makhfi) as [max] FROM p_av_karkard_khososiat where name_karkard = N'" & SqlText(Trim(TextBoxX9.Text)) & "' and code_estekhdam = '" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & _
+                    dt1 = objDbfunctions.FunQry("SELECT max(code_makhfi) as [max] FROM p_av_karkard_khososiat where name_karkard = N'" & SqlText(Trim(TextBoxX9.Text)) & "' and code_estekhdam = '" & Val(DataGridView3.Rows(i).Cells(0).Value.ToString) & "'    and code_a='" & set_data.code_a & _
                                "' " & _
                                " and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & _
                                  "' and code_da='" & set_data.code_da & _
                                  "' and code_dy='" & set_data.code_dy & _
                                  "'  " _
-                     , ClsFunction.DataType.DataTable), DataTable)
+                     , ClsFunction.DataType.DataTable)
                     If dt1.Rows.Count > 0 Then
                         Str_MakhfiKhosososiat = Val(dt1.Rows(0).Item(0).ToString) + 1
                     Else
@@ -305,8 +305,8 @@ Partial Public Class D_Frm_Av_Marefi_karkard
             Dim dt_khososiat As New DataTable
             ' For each employment code, keeps only the settings row with the largest code_makhfi
             ' for that name. The outer alias a ties the subquery to the same employment code.
-            dt_khososiat = CType(objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_karkard_khososiat as a  where name_karkard=N'" & SqlText(NamekarkardKoliCopy) & "' and  code_makhfi in (select max(code_makhfi) from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardKoliCopy) & "' and a.code_estekhdam=code_estekhdam  ) " _
-                         , ClsFunction.DataType.DataTable), DataTable)
+            dt_khososiat = objDbfunctions.FunQry("select code_makhfi,code_estekhdam,sale_sodor,mahe_sodor from p_av_karkard_khososiat as a  where name_karkard=N'" & SqlText(NamekarkardKoliCopy) & "' and  code_makhfi in (select max(code_makhfi) from p_av_karkard_khososiat where  name_karkard=N'" & SqlText(NamekarkardKoliCopy) & "' and a.code_estekhdam=code_estekhdam  ) " _
+                         , ClsFunction.DataType.DataTable)
 
             ' The result is only used to warn when the item has no settings at all.
             If dt_khososiat.Rows.Count < 1 Then
