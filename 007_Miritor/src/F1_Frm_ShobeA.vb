@@ -12,7 +12,7 @@ Partial Public Class F1_Frm_ShobeA
 
         ' s1 is either empty or a fragment starting with " and ", so it must sit after the fixed
         ' conditions and before the order by.
-        dt = CType(objDbfunctions.FunQry("SELECT code_shobe,shomare_shobe,name_shobe from p_shobe       where code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry("SELECT code_shobe,shomare_shobe,name_shobe from p_shobe       where code_a='" & Replace(code_a, "'", "''") & "'  and code_sh='" & Replace(code_sh, "'", "''") & "' and code_b='" & Replace(code_b, "'", "''") & "' and code_da='" & Replace(code_da, "'", "''") & "' and code_dy='" & Replace(code_dy, "'", "''") & "'  " & s1 & " order by code_shobe", ClsFunction.DataType.DataTable)
         ' Must be False before the DataSource is set, or the grid adds its own columns next to the
         ' designer ones; selection reads the code from cell 0 and the name from cell 2.
         DataGridView1.AutoGenerateColumns = False
