@@ -216,7 +216,7 @@ Partial Public Class Form_salmali
         cmd71s221.ExecuteNonQuery()
         ''''''''''''''''''''''''goroh_hasab_a''''''''''''''''''''''''''''''''
 
-        dtabgorohhasab = CType(objDbfunctions.FunQry("SELECT *  from goroh_hasab_a     ", ClsFunction.DataType.DataTable), DataTable)
+        dtabgorohhasab = objDbfunctions.FunQry("SELECT *  from goroh_hasab_a     ", ClsFunction.DataType.DataTable)
 
         ' goroh_hasab_a is read whole, with no year or code filter, so every row in it is copied
         ' into the new year on each run. Columns are taken by position from SELECT *, from code_g
@@ -248,7 +248,7 @@ Partial Public Class Form_salmali
         End If
 
         ''''''''''''''''''''''''''''kol_hasab '''''''''''''''''''''''''''''''''''''''''
-        Me.dtab = CType(objDbfunctions.FunQry("SELECT code from sal_mali   where name  =N'" & Replace(Trim(ComboBox1.Text), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable), DataTable)
+        Me.dtab = objDbfunctions.FunQry("SELECT code from sal_mali   where name  =N'" & Replace(Trim(ComboBox1.Text), "'", "''") & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         ' The source year's code comes from sal_mali, matched by name and the five codes. The
         ' chart, bank, cost centre, description and link copies below run only when exactly one
         ' year matches, so zero or several matches skip this whole block.
@@ -257,7 +257,7 @@ Partial Public Class Form_salmali
             ' salmali from TextBoxX1; this is what moves the rows into the new year. These copies
             ' have no check for rows already in the new year, so a second run attempts every
             ' insert again, and any refused insert is dropped by the empty Catch.
-            Dim dtabKolhasab As DataTable = CType(objDbfunctions.FunQry("SELECT * from kol_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabKolhasab As DataTable = objDbfunctions.FunQry("SELECT * from kol_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtabKolhasab.Rows.Count > 0 Then
 
                 ' Levels are copied top down: kol_hasab here, then moein_hasab, tafsili_hasab and
@@ -290,7 +290,7 @@ Partial Public Class Form_salmali
             End If
 
             ''''''''''''''''''''''''''moein_hasab '''''''''''''''''''''''''''''''''''''''''
-            Dim dtabmoeinhasb As DataTable = CType(objDbfunctions.FunQry("SELECT * from moein_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabmoeinhasb As DataTable = objDbfunctions.FunQry("SELECT * from moein_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtabmoeinhasb.Rows.Count > 0 Then
                 For i = 0 To dtabmoeinhasb.Rows.Count - 1
                     Dim cmdMoeinHasab As New SqlClient.SqlCommand
@@ -327,7 +327,7 @@ Partial Public Class Form_salmali
             End If
 
             ''''''''''''''''''''''''''tafsili_hasab '''''''''''''''''''''''''''''''''''''''''
-            Dim dtabtafsilihasb As DataTable = CType(objDbfunctions.FunQry("SELECT * from tafsili_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabtafsilihasb As DataTable = objDbfunctions.FunQry("SELECT * from tafsili_hasab   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable)
 
             ' Rows come ordered by code_g, code_k, code_m and code_t, and are inserted in that
             ' order.
@@ -363,7 +363,7 @@ Partial Public Class Form_salmali
                 Next
             End If
             ''''''''''''''''''''''''''tafsili_hasab2 '''''''''''''''''''''''''''''''''''''''''
-            Dim dtabtafsilihasb2 As DataTable = CType(objDbfunctions.FunQry("SELECT * from tafsili_hasab2   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabtafsilihasb2 As DataTable = objDbfunctions.FunQry("SELECT * from tafsili_hasab2   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' order by code_g,code_k,code_m,code_t", ClsFunction.DataType.DataTable)
 
             If dtabtafsilihasb2.Rows.Count > 0 Then
                 For i = 0 To dtabtafsilihasb2.Rows.Count - 1
@@ -397,7 +397,7 @@ Partial Public Class Form_salmali
                 Next
             End If
             ''''''''''''''''''''''''''moshakhasat_bank  '''''''''''''''''''''''''''''''''''''''''
-            Dim dtabmoshakhasathesabhayebank As DataTable = CType(objDbfunctions.FunQry("SELECT *  from moshakhasat_bank   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabmoshakhasathesabhayebank As DataTable = objDbfunctions.FunQry("SELECT *  from moshakhasat_bank   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "'  and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dtabmoshakhasathesabhayebank.Rows.Count > 0 Then
                 For i = 0 To dtabmoshakhasathesabhayebank.Rows.Count - 1
                     Dim cmdMoshakhasathesabhayebank As New SqlClient.SqlCommand
@@ -437,7 +437,7 @@ Partial Public Class Form_salmali
             End If
 
             ''''''''''''''''''''''''''markaz_hazene  '''''''''''''''''''''''''''''''''''''''''
-            Dim dtabmarkazhazeine As DataTable = CType(objDbfunctions.FunQry("SELECT * from markaz_hazene   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabmarkazhazeine As DataTable = objDbfunctions.FunQry("SELECT * from markaz_hazene   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             If dtabmarkazhazeine.Rows.Count > 0 Then
                 For i = 0 To dtabmarkazhazeine.Rows.Count - 1
                     Dim cmdmarkazhazeine As New SqlClient.SqlCommand
@@ -464,7 +464,7 @@ Partial Public Class Form_salmali
             End If
 
             ''''''''''''''''''''''''''tasili_sharh  ''''''''''''''''''''''''''''''''''''''''
-            Dim dtabsharh As DataTable = CType(objDbfunctions.FunQry("SELECT * from sharh   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sha='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabsharh As DataTable = objDbfunctions.FunQry("SELECT * from sharh   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sha='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'", ClsFunction.DataType.DataTable)
             ' In sharh the column code_sh holds the description's own number, read from position
             ' 1. For that reason the query and the insert both put the shared code_sh value in
             ' code_sha.
@@ -497,7 +497,7 @@ Partial Public Class Form_salmali
 
 
                 ''''''''''''''''''''''''''groh_vabasteh   ertabat_groh_vabaste''''''''''''''''''''''''''''''''''''''''
-                Dim dtabgrohvabastehertabater As DataTable = CType(objDbfunctions.FunQry("SELECT * from ertabat_groh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) ) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) ) from ertabat_groh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
+                Dim dtabgrohvabastehertabater As DataTable = objDbfunctions.FunQry("SELECT * from ertabat_groh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) ) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) ) from ertabat_groh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable)
 
                 ' Only links whose code_g/code_k/code_m/code_t/code_groh key is not yet in the new
                 ' year are read. Running the copy again therefore adds the missing links and
@@ -542,7 +542,7 @@ Partial Public Class Form_salmali
 
                 ' This uses the same rerun filter as the group links, with code_zirgroh added as a
                 ' sixth key part.
-                Dim dtabgrohvabastehertabater As DataTable = CType(objDbfunctions.FunQry("SELECT * from ertabat_zirgroh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) +'/'+ cast(code_zirgroh as char(10))) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) +'/'+ cast(code_zirgroh as char(10))) from ertabat_zirgroh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
+                Dim dtabgrohvabastehertabater As DataTable = objDbfunctions.FunQry("SELECT * from ertabat_zirgroh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) +'/'+ cast(code_zirgroh as char(10))) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_groh as char(10)) +'/'+ cast(code_zirgroh as char(10))) from ertabat_zirgroh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable)
                 If dtabgrohvabastehertabater.Rows.Count > 0 Then
                     For i = 0 To dtabgrohvabastehertabater.Rows.Count - 1
                         Dim cmdertabatgrohvabaste As New SqlClient.SqlCommand
@@ -586,7 +586,7 @@ Partial Public Class Form_salmali
 
                 ' The rerun filter here keys on code_g/code_k/code_m/code_t/code_mh, in the same
                 ' padded, '/'-joined form.
-                Dim dtabmarkazvabastehertabat As DataTable = CType(objDbfunctions.FunQry("SELECT * from ertabat_markaz_hazeine   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_mh as char(10)) ) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_mh as char(10)) ) from ertabat_markaz_hazeine where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
+                Dim dtabmarkazvabastehertabat As DataTable = objDbfunctions.FunQry("SELECT * from ertabat_markaz_hazeine   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_mh as char(10)) ) not in ( select (CAST(code_g as char(10))+'/' + CAST(code_k as char(10))+'/' + CAST(code_m as char(10)) +'/' + CAST(code_t as char(10))+'/' + CAST(code_mh as char(10)) ) from ertabat_markaz_hazeine where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' )", ClsFunction.DataType.DataTable)
                 If dtabmarkazvabastehertabat.Rows.Count > 0 Then
                     For i = 0 To dtabmarkazvabastehertabat.Rows.Count - 1
                         Dim cmdermarkaz_hazine As New SqlClient.SqlCommand
@@ -627,7 +627,7 @@ Partial Public Class Form_salmali
             Exit Sub
         End If
         ''''''''''''''''''''''''''dasta_chek''''''''''''''''''''''''''''''''''''''''
-        Dim dtabdastachek As DataTable = CType(objDbfunctions.FunQry("SELECT salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,sh_sh,sh_pa,tadad, code_t2 from test_moror_dastachek      where  salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable), DataTable)
+        Dim dtabdastachek As DataTable = objDbfunctions.FunQry("SELECT salmali,code_g,code_k,code_m,code_t,code_h,name_h,code_dasta,name_dasta,sh_sh,sh_pa,tadad, code_t2 from test_moror_dastachek      where  salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' ", ClsFunction.DataType.DataTable)
         ' The source is test_moror_dastachek with an explicit column list, so positions follow
         ' that list: salmali 0, code_g 1 to code_t 4, code_h 5, name_h 6, code_dasta 7, name_dasta
         ' 8, sh_sh 9, sh_pa 10, tadad 11, code_t2 12.
@@ -665,7 +665,7 @@ Partial Public Class Form_salmali
             Next
         End If
         ''''''''''''''''''''''''''moror_dasta_chek''''''''''''''''''''''''''''''''''''''''
-        Dim dtabmorordastachek As DataTable = CType(objDbfunctions.FunQry("SELECT * from moror_dasta_chek   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_d in (SELECT code_dasta  from dasta_chek   where   salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "')  and code_hb in (SELECT code_h  from dasta_chek   where   salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') ", ClsFunction.DataType.DataTable), DataTable)
+        Dim dtabmorordastachek As DataTable = objDbfunctions.FunQry("SELECT * from moror_dasta_chek   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "' and code_d in (SELECT code_dasta  from dasta_chek   where   salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "')  and code_hb in (SELECT code_h  from dasta_chek   where   salmali='" & Val(TextBoxX1.Text) & "' and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') ", ClsFunction.DataType.DataTable)
 
         ' A movement is copied only when its code_d is among the new year's code_dasta values and
         ' its code_hb is among the new year's code_h values. This is why it runs after the
@@ -720,7 +720,7 @@ Partial Public Class Form_salmali
 
             ' A source group is skipped when its code_m already exists in the new year, so code_m
             ' alone decides the rerun check here.
-            Dim dtabgrohvabasteh As DataTable = CType(objDbfunctions.FunQry("SELECT * from groh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_m not in ( select code_m from groh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabgrohvabasteh As DataTable = objDbfunctions.FunQry("SELECT * from groh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and code_m not in ( select code_m from groh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable)
 
             If dtabgrohvabasteh.Rows.Count > 0 Then
                 For i = 0 To dtabgrohvabasteh.Rows.Count - 1
@@ -753,7 +753,7 @@ Partial Public Class Form_salmali
 
             ' The rerun check for sub-groups is the pair code_groh/code_m, so the same code_m can
             ' be copied under different groups.
-            Dim dtabzirgrohvabasteh As DataTable = CType(objDbfunctions.FunQry("SELECT *  from zirgroh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (CAST(code_groh as char(10))+'/' + CAST(code_m as char(10))) not in ( select (CAST(code_groh as char(10))+'/' + CAST(code_m as char(10))) from zirgroh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabzirgrohvabasteh As DataTable = objDbfunctions.FunQry("SELECT *  from zirgroh_vabaste   where   salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' and (CAST(code_groh as char(10))+'/' + CAST(code_m as char(10))) not in ( select (CAST(code_groh as char(10))+'/' + CAST(code_m as char(10))) from zirgroh_vabaste where salmali =" & Val(TextBoxX1.Text) & " and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' )", ClsFunction.DataType.DataTable)
 
             If dtabzirgrohvabasteh.Rows.Count > 0 Then
                 For i = 0 To dtabzirgrohvabasteh.Rows.Count - 1
@@ -789,7 +789,7 @@ Partial Public Class Form_salmali
         Try
             ' Both budget unit tables follow the sharh layout: code_sh is the row's own code, and
             ' the shared code sits in code_sha.
-            Dim dtabBudget_Omrani_Vahed As DataTable = CType(objDbfunctions.FunQry("SELECT * from Budget_Omrani_Vahed  where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sha='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabBudget_Omrani_Vahed As DataTable = objDbfunctions.FunQry("SELECT * from Budget_Omrani_Vahed  where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sha='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dtabBudget_Omrani_Vahed.Rows.Count > 0 Then
                 For i = 0 To dtabBudget_Omrani_Vahed.Rows.Count - 1
                     Dim cmdBudget_Omrani_Vahed As New SqlClient.SqlCommand
@@ -815,7 +815,7 @@ Partial Public Class Form_salmali
 
         End Try
         Try
-            Dim dtabBudget_Omrani_Amaliat As DataTable = CType(objDbfunctions.FunQry("SELECT * from Budget_Omrani_Amaliat  where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sha='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabBudget_Omrani_Amaliat As DataTable = objDbfunctions.FunQry("SELECT * from Budget_Omrani_Amaliat  where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sha='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             If dtabBudget_Omrani_Amaliat.Rows.Count > 0 Then
                 For i = 0 To dtabBudget_Omrani_Amaliat.Rows.Count - 1
                     Dim cmdBudget_Omrani_Amaliat As New SqlClient.SqlCommand
@@ -845,7 +845,7 @@ Partial Public Class Form_salmali
         Try
             ' Codes are read by position 1 to 5 from SELECT *, while the share columns are read by
             ' name.
-            Dim dtabBudjeH As DataTable = CType(objDbfunctions.FunQry("SELECT *  from budje_pishnahadi_daramad where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable), DataTable)
+            Dim dtabBudjeH As DataTable = objDbfunctions.FunQry("SELECT *  from budje_pishnahadi_daramad where    salmali='" & Val(dtab.Rows(0).Item(0).ToString) & "' and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "' ", ClsFunction.DataType.DataTable)
             If dtabBudjeH.Rows.Count > 0 Then
                 For i = 0 To dtabBudjeH.Rows.Count - 1
                     Dim cmdBudjeH As New SqlClient.SqlCommand
