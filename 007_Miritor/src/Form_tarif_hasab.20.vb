@@ -72,7 +72,7 @@ Partial Public Class Form_tarif_hasab
             ' Group accounts are not filtered by fiscal year, unlike the lower levels. Val turns
             ' the typed code into a number, and empty text gives 0. Quotes in the company keys are
             ' doubled before they are put into the SQL text.
-            dt = CType(objDbfunctions.FunQry(" select name_g,sharh,noe_h from goroh_hasab where code_g=" & Val(Me.TextBoxX1.Text) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" select name_g,sharh,noe_h from goroh_hasab where code_g=" & Val(Me.TextBoxX1.Text) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
@@ -94,8 +94,8 @@ Partial Public Class Form_tarif_hasab
        
         If Me.TabControl1.SelectedTab.Name = "TabItem2" Then
             Me.TextBoxX14.Text = ""
-            dt = CType(objDbfunctions.FunQry(" select name_k,sharh,mahiat_h,Sagf,code_boje,NoeEtebar,NoeMasraf" & _
-              "  from kol_hasab where code_k=" & Val(Me.TextBoxX1.Text) & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" select name_k,sharh,mahiat_h,Sagf,code_boje,NoeEtebar,NoeMasraf" & _
+              "  from kol_hasab where code_k=" & Val(Me.TextBoxX1.Text) & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
@@ -131,7 +131,7 @@ Partial Public Class Form_tarif_hasab
             End If
         End If
         If Me.TabControl1.SelectedTab.Name = "TabItem3" Then
-            dt = CType(objDbfunctions.FunQry(" select name_m,sharh,maheat_h,g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from moein_hasab where code_m=" & Val(Me.TextBoxX1.Text) & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" select name_m,sharh,maheat_h,g_fahal,code_boje,Sagf,NoeEtebar,NoeMasraf from moein_hasab where code_m=" & Val(Me.TextBoxX1.Text) & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
@@ -164,7 +164,7 @@ Partial Public Class Form_tarif_hasab
             End If
         End If
         If Me.TabControl1.SelectedTab.Name = "TabItem5" Then
-            dt = CType(objDbfunctions.FunQry(" select name_t,sharh,g_fahal,maheat_h,code_boje,Sagf,NoeEtebar,NoeMasraf from tafsili_hasab where code_t=" & Val(Me.TextBoxX1.Text) & "and code_m=" & code_m & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" select name_t,sharh,g_fahal,maheat_h,code_boje,Sagf,NoeEtebar,NoeMasraf from tafsili_hasab where code_t=" & Val(Me.TextBoxX1.Text) & "and code_m=" & code_m & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
@@ -199,8 +199,8 @@ Partial Public Class Form_tarif_hasab
             End If
         End If
         If Me.TabControl1.SelectedTab.Name = "TabItem22" Then
-            dt = CType(objDbfunctions.FunQry(" select name_t2,sharh,g_fahal,maheat_h,code_boje,Sagf,NoeEtebar,NoeMasraf" & _
-                     " from tafsili_hasab2 where code_t2=" & Val(Me.TextBoxX1.Text) & "and code_t=" & code_t & "and code_m=" & code_m & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable), DataTable)
+            dt = objDbfunctions.FunQry(" select name_t2,sharh,g_fahal,maheat_h,code_boje,Sagf,NoeEtebar,NoeMasraf" & _
+                     " from tafsili_hasab2 where code_t2=" & Val(Me.TextBoxX1.Text) & "and code_t=" & code_t & "and code_m=" & code_m & "and code_k=" & code_k & " and code_g=" & code_g & " and salmali=" & Trim(set_data.id_salmali) & "and code_a='" & Replace(set_data.code_a, "'", "''") & "'  and code_sh='" & Replace(set_data.code_sh, "'", "''") & "' and code_b='" & Replace(set_data.code_b, "'", "''") & "' and code_da='" & Replace(set_data.code_da, "'", "''") & "' and code_dy='" & Replace(set_data.code_dy, "'", "''") & "'", ClsFunction.DataType.DataTable)
             If dt.Rows.Count > 0 Then
                 Me.TextBoxX2.Text = Trim(dt.Rows(0).Item(0).ToString)
                 Me.TextBoxX13.Text = Trim(dt.Rows(0).Item(1).ToString)
