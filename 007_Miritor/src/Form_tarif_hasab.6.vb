@@ -176,7 +176,7 @@ lbl_next:
         End If
         ' The group must already exist for this fiscal year and these company keys. This routine
         ' only updates a group and never inserts one.
-        dtab = CType(objDbfunctions.FunQry("SELECT code_g from goroh_hasab  where code_g ='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and (salmali=" & Trim(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') ", ClsFunction.DataType.DataTable), DataTable)
+        dtab = objDbfunctions.FunQry("SELECT code_g from goroh_hasab  where code_g ='" & Replace(Trim(TextBoxX1.Text), "'", "''") & "' and (salmali=" & Trim(id_salmali) & " and code_a='" & code_a & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "') ", ClsFunction.DataType.DataTable)
         If dtab.Rows.Count < 1 Then
             Pmsgbox.ShowMessage(1, "کد حساب " & TextBoxX1.Text & " موجود نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             TextBoxX1.Focus()
@@ -210,7 +210,7 @@ lbl_next:
         TedadV2 = 3
 
         Dim dt As New DataTable
-        dt = CType(objDbfunctions.FunQry_sys("select TedadKol,TedadMoein,TedadT1,TedadT2,TedadV2 from shercat ", ClsFunction.DataType.DataTable), DataTable)
+        dt = objDbfunctions.FunQry_sys("select TedadKol,TedadMoein,TedadT1,TedadT2,TedadV2 from shercat ", ClsFunction.DataType.DataTable)
         If dt.Rows.Count > 0 Then
             TedadKol = CInt(Val(dt.Rows(0).Item(0).ToString))
             TedadMoein = CInt(Val(dt.Rows(0).Item(1).ToString))
