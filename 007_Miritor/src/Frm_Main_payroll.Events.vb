@@ -41,7 +41,7 @@ Partial Public Class Frm_Main_payroll
     Private Sub خالیکردنپایگاهدادهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles خالیکردنپایگاهدادهToolStripMenuItem.Click
         If Pmsgbox.ShowMessage(1, "آیا می خواهید همه اطلاعات حقوق و دستمزد حذف شود ؟", "پیغام ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign, 0) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Try
-            Dim tables As DataTable = CType(objDbfunctions.FunQry(" select TABLE_NAME from INFORMATION_SCHEMA.TABLES where TABLE_TYPE='BASE TABLE' ", ClsFunction.DataType.DataTable), DataTable)
+            Dim tables As DataTable = objDbfunctions.FunQry(" select TABLE_NAME from INFORMATION_SCHEMA.TABLES where TABLE_TYPE='BASE TABLE' ", ClsFunction.DataType.DataTable)
             For Each row As DataRow In tables.Rows
                 Dim name As String = row(0).ToString
                 If name.StartsWith("p_", StringComparison.OrdinalIgnoreCase) Then
