@@ -65,13 +65,13 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         Me.DataGridView1.Columns("Column0").SortMode = DataGridViewColumnSortMode.NotSortable
         Dim tbl_name_list As DataTable = New DataTable
         Dim tbl_name_list2 As DataTable = New DataTable
-        tbl_name_list2 = CType(objDbfunctions.FunQry("SELECT     p_av_mazaya_khososiat.code_makhfi , p_av_mazaya_khososiat.name_mazaya " & _
+        tbl_name_list2 = objDbfunctions.FunQry("SELECT     p_av_mazaya_khososiat.code_makhfi , p_av_mazaya_khososiat.name_mazaya " & _
                                                       " FROM         p_av_moarefi_mazaya " & _
                                                       " RIGHT OUTER JOIN p_av_mazaya_khososiat " & _
                                                       " ON p_av_moarefi_mazaya.code_dy = p_av_mazaya_khososiat.code_dy AND p_av_moarefi_mazaya.code_da = p_av_mazaya_khososiat.code_da AND p_av_moarefi_mazaya.code_b = p_av_mazaya_khososiat.code_b AND p_av_moarefi_mazaya.code_sh = p_av_mazaya_khososiat.code_sh AND  " & _
                                                       " p_av_moarefi_mazaya.code_a = p_av_mazaya_khososiat.code_a AND p_av_moarefi_mazaya.name_mazaya = p_av_mazaya_khososiat.name_mazaya" & _
                                                       " where p_av_mazaya_khososiat.code_makhfi  IN  (SELECT  max(code_makhfi) FROM         p_av_mazaya_khososiat AS a  WHERE    code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and  a.code_estekhdam=" & Val(code_estakhdam) & " and    a.name_mazaya = p_av_mazaya_khososiat.name_mazaya AND a.code_estekhdam = p_av_mazaya_khososiat.code_estekhdam     and ((a.sale_ejra<'" & Replace(sal_ta, "'", "''") & "' or  (a.sale_ejra= '" & Replace(sal_ta, "'", "''") & "'  and    a.mahe_ejra<='" & Val(mah_ta) & "' ))  )) and p_av_mazaya_khososiat.geyre_faal='0' and p_av_mazaya_khososiat.sabt='1'  " & _
-                                                      " and p_av_mazaya_khososiat.code_a='" & set_data.code_a & "'  and p_av_mazaya_khososiat.code_sh='" & set_data.code_sh & "' and p_av_mazaya_khososiat.code_b='" & set_data.code_b & "' and p_av_mazaya_khososiat.code_da='" & set_data.code_da & "' and p_av_mazaya_khososiat.code_dy='" & set_data.code_dy & "'    ORDER BY p_av_moarefi_mazaya.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable), DataTable)
+                                                      " and p_av_mazaya_khososiat.code_a='" & set_data.code_a & "'  and p_av_mazaya_khososiat.code_sh='" & set_data.code_sh & "' and p_av_mazaya_khososiat.code_b='" & set_data.code_b & "' and p_av_mazaya_khososiat.code_da='" & set_data.code_da & "' and p_av_mazaya_khososiat.code_dy='" & set_data.code_dy & "'    ORDER BY p_av_moarefi_mazaya.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable)
         If tbl_name_list2.Rows.Count > 0 Then
             For I As Integer = 0 To tbl_name_list2.Rows.Count - 1
                 Me.DataGridView1.Columns.Add("M" & j, Trim(tbl_name_list2.Rows(I).Item(1).ToString))
@@ -140,7 +140,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         j += 1
 
         Dim tbl_name_list4 As DataTable = New DataTable
-        tbl_name_list4 = CType(objDbfunctions.FunQry("SELECT     p_av_kosorat_khososiat.code_makhfi , p_av_kosorat_khososiat.name_kosorat " & _
+        tbl_name_list4 = objDbfunctions.FunQry("SELECT     p_av_kosorat_khososiat.code_makhfi , p_av_kosorat_khososiat.name_kosorat " & _
                                                       " FROM         p_av_moarefi_kosorat " & _
                                                       " RIGHT OUTER JOIN p_av_kosorat_khososiat " & _
                                                       " ON p_av_moarefi_kosorat.code_dy = p_av_kosorat_khososiat.code_dy AND p_av_moarefi_kosorat.code_da = p_av_kosorat_khososiat.code_da AND  " & _
@@ -148,7 +148,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                                                       " p_av_moarefi_kosorat.code_a = p_av_kosorat_khososiat.code_a AND p_av_moarefi_kosorat.name_kosorat = p_av_kosorat_khososiat.name_kosorat" & _
                                                       " where p_av_kosorat_khososiat.code_makhfi  IN  (SELECT  max(code_makhfi) FROM         p_av_kosorat_khososiat AS a " & _
                                                       " WHERE   a.code_estekhdam=" & Val(code_estakhdam) & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and    a.name_kosorat = p_av_kosorat_khososiat.name_kosorat AND a.code_estekhdam = p_av_kosorat_khososiat.code_estekhdam     and ((a.sale_ejra<'" & Replace(sal_ta, "'", "''") & "' or  (a.sale_ejra= '" & Replace(sal_ta, "'", "''") & "'  and    a.mahe_ejra<='" & Val(mah_ta) & "' ))  )) and p_av_kosorat_khososiat.geyre_faal='0' and p_av_kosorat_khososiat.sabt='1'   " & _
-                                                      " and p_av_kosorat_khososiat.code_a='" & set_data.code_a & "'  and p_av_kosorat_khososiat.code_sh='" & set_data.code_sh & "' and p_av_kosorat_khososiat.code_b='" & set_data.code_b & "' and p_av_kosorat_khososiat.code_da='" & set_data.code_da & "' and p_av_kosorat_khososiat.code_dy='" & set_data.code_dy & "'   ORDER BY p_av_moarefi_kosorat.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable), DataTable)
+                                                      " and p_av_kosorat_khososiat.code_a='" & set_data.code_a & "'  and p_av_kosorat_khososiat.code_sh='" & set_data.code_sh & "' and p_av_kosorat_khososiat.code_b='" & set_data.code_b & "' and p_av_kosorat_khososiat.code_da='" & set_data.code_da & "' and p_av_kosorat_khososiat.code_dy='" & set_data.code_dy & "'   ORDER BY p_av_moarefi_kosorat.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable)
 
         If tbl_name_list4.DefaultView.Count > 0 Then
             For I As Integer = 0 To tbl_name_list4.DefaultView.Count - 1
@@ -184,7 +184,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
         j += 1
 
         Dim tbl_name_list6 As DataTable = New DataTable
-        tbl_name_list6 = CType(objDbfunctions.FunQry("SELECT     p_av_taahodat_khososiat.code_makhfi , p_av_taahodat_khososiat.name_taahodat " & _
+        tbl_name_list6 = objDbfunctions.FunQry("SELECT     p_av_taahodat_khososiat.code_makhfi , p_av_taahodat_khososiat.name_taahodat " & _
                                                       " FROM         p_av_moarefi_taahodat " & _
                                                       " RIGHT OUTER JOIN p_av_taahodat_khososiat " & _
                                                       " ON p_av_moarefi_taahodat.code_dy = p_av_taahodat_khososiat.code_dy AND p_av_moarefi_taahodat.code_da = p_av_taahodat_khososiat.code_da AND  " & _
@@ -192,7 +192,7 @@ Partial Public Class G_Frm_M_gozaresh_Hogog_M3
                                                       " p_av_moarefi_taahodat.code_a = p_av_taahodat_khososiat.code_a AND p_av_moarefi_taahodat.name_taahodat = p_av_taahodat_khososiat.name_taahodat" & _
                                                       " where p_av_taahodat_khososiat.code_makhfi  IN  (SELECT  max(code_makhfi) FROM         p_av_taahodat_khososiat AS a  WHERE   a.code_estekhdam=" & Val(code_estakhdam) & "   and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  and    a.name_taahodat = p_av_taahodat_khososiat.name_taahodat AND a.code_estekhdam = p_av_taahodat_khososiat.code_estekhdam     and ((a.sale_ejra<'" & Replace(sal_ta, "'", "''") & "' or  (a.sale_ejra= '" & Replace(sal_ta, "'", "''") & "'  and    a.mahe_ejra<='" & Val(mah_ta) & "' ))  )) and p_av_taahodat_khososiat.geyre_faal='0' and p_av_taahodat_khososiat.sabt='1' " & _
                                                       " and p_av_taahodat_khososiat.code_a='" & set_data.code_a & "'  and p_av_taahodat_khososiat.code_sh='" & set_data.code_sh & "' and p_av_taahodat_khososiat.code_b='" & set_data.code_b & "' and p_av_taahodat_khososiat.code_da='" & set_data.code_da & "' and p_av_taahodat_khososiat.code_dy='" & set_data.code_dy & "'    " & _
-                                                      " ORDER BY p_av_moarefi_taahodat.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable), DataTable)
+                                                      " ORDER BY p_av_moarefi_taahodat.sort,sale_sodor DESC, mahe_sodor DESC ", ClsFunction.DataType.DataTable)
         If tbl_name_list6.DefaultView.Count > 0 Then
             For I As Integer = 0 To tbl_name_list6.DefaultView.Count - 1
                 Me.DataGridView1.Columns.Add("t" & j, Trim(tbl_name_list6.DefaultView(I).Item(1).ToString))
