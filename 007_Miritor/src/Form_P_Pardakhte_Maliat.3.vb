@@ -205,8 +205,8 @@ Partial Public Class Form_P_Pardakhte_Maliat
         ' IdSanad is always saved as 0 here.
         com.Parameters.AddWithValue("@IdSanad", 0)
         com.Parameters.AddWithValue("@salmali", set_data.id_salmali)
-        com.Parameters.AddWithValue("@ShomareHesab", t13.Text.ToString.Trim)
-        com.Parameters.AddWithValue("@NameShobe", t14.Text.ToString.Trim)
+        com.Parameters.AddWithValue("@ShomareHesab", t13.Text.Trim)
+        com.Parameters.AddWithValue("@NameShobe", t14.Text.Trim)
         ' t14.Tag must hold a value before saving, because ToString is called on it directly.
         com.Parameters.AddWithValue("@Bank", t14.Tag.ToString.Trim)
         com.ExecuteNonQuery()
