@@ -50,8 +50,8 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             dtshh = objDbfunctions.FunQry("SELECT Shomarehesab from p_sazeman_show where noe = N'بانک' and geyre_faal='0' and code_g='" & code_g & "'  and code_k='" & code_k & "'  and code_m='" & code_m & "'  and code_t='" & code_t & "' and code_t2='" & code_t2 & "'      and code_a='" & set_data.code_a & "'  and code_sh='" & set_data.code_sh & "' and code_b='" & set_data.code_b & "' and code_da='" & set_data.code_da & "' and code_dy='" & set_data.code_dy & "'  ", ClsFunction.DataType.DataTable)
             Dim shhesab As String = ""
             If dtshh.Rows.Count > 0 Then shhesab = Trim(dtshh.Rows(0).Item(0).ToString)
-            Dim LCTMP As Globalization.CultureInfo
-            LCTMP = System.Threading.Thread.CurrentThread.CurrentCulture
+            Dim oldCI As Globalization.CultureInfo
+            oldCI = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
             Try
             Dim AppExl As New Microsoft.Office.Interop.Excel.ApplicationClass()
@@ -89,7 +89,7 @@ Partial Public Class M_Frm_As_Pardakht_Hogog1
             AppExl.Rows.AutoFit()
             AppExl.Visible = True
             Finally
-            System.Threading.Thread.CurrentThread.CurrentCulture = LCTMP
+            System.Threading.Thread.CurrentThread.CurrentCulture = oldCI
             End Try
         End If
     End Sub
