@@ -93,9 +93,9 @@ Public Class C_Frm_Reshte_tahsili
         End If
 
 
-        Dim p As New Integer
+        Dim code_reshte As New Integer
 
-        p = Val(TextBox1.Text)
+        code_reshte = Val(TextBox1.Text)
 
         dt = objDbfunctions.FunQry("SELECT code_reshte FROM p_reshte where code_reshte='" & Val(TextBox1.Text) & "' and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'   and code_a='" + set_data.code_a + "'  and code_sh='" + set_data.code_sh + "' and code_b='" + set_data.code_b + "' and code_da='" + set_data.code_da + "' and code_dy='" + set_data.code_dy + "'  ", ClsFunction.DataType.DataTable)
 
@@ -105,8 +105,8 @@ Public Class C_Frm_Reshte_tahsili
             If Trim(TextBox1.Text) = "" Then
 
 
-                p = max_code_reshte()
-                If p = 0 Then
+                code_reshte = max_code_reshte()
+                If code_reshte = 0 Then
                     ShowMessage(1, "کد جدید قابل تخصیص نمی باشد", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     TextBox2.Focus()
                     Exit Sub
@@ -115,7 +115,7 @@ Public Class C_Frm_Reshte_tahsili
             End If
             cm.CommandText = "insert into p_reshte(code_reshte,name_reshte,sabt,flag ,  code_a, code_sh, code_b, code_da, code_dy)values(@code_reshte,@name_reshte,@sabt,@flag ,  @code_a, @code_sh, @code_b, @code_da, @code_dy)"
 
-            cm.Parameters.AddWithValue("@code_reshte", p)
+            cm.Parameters.AddWithValue("@code_reshte", code_reshte)
 
             cm.Parameters.AddWithValue("@code_a", set_data.code_a)
             cm.Parameters.AddWithValue("@code_sh", set_data.code_sh)
@@ -136,7 +136,7 @@ Public Class C_Frm_Reshte_tahsili
 
 
         If Trim(TextBox1.Text) = "" Then
-            ShowMessage(1, "اطلاعات فوق با کد " & p & " ثبت شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            ShowMessage(1, "اطلاعات فوق با کد " & code_reshte & " ثبت شد", "پیغام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
 
         End If
 
