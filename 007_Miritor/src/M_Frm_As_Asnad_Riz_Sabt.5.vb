@@ -171,53 +171,53 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                                         ") and p_av_moarefi_kosorat.code_a='" & code_a & "'  and p_av_moarefi_kosorat.code_sh='" & code_sh & "' and p_av_moarefi_kosorat.code_b='" & code_b & "' and p_av_moarefi_kosorat.code_da='" & code_da & "' and p_av_moarefi_kosorat.code_dy='" & code_dy & "' " & _
                                         " ORDER BY p_av_moarefi_kosorat.name_kosorat", ClsFunction.DataType.DataTable)
             If dt_bd.Rows.Count > 0 Then
-                Dim cm44 As New SqlClient.SqlCommand
-                cm44.Connection = ClsFunction.setcon()
+                Dim com_sanad2_insert_bd As New SqlClient.SqlCommand
+                com_sanad2_insert_bd.Connection = ClsFunction.setcon()
 
-                cm44.CommandText = com_sanad2_insert_text
-                cm44.Parameters.AddWithValue("@salmali", id_salmali)
-                cm44.Parameters.AddWithValue("@code_s", code_s)
-                cm44.Parameters.AddWithValue("@r", max_row(code_s))
+                com_sanad2_insert_bd.CommandText = com_sanad2_insert_text
+                com_sanad2_insert_bd.Parameters.AddWithValue("@salmali", id_salmali)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_s", code_s)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@r", max_row(code_s))
                 ' Indexes follow the SELECT order: 0 code_h, 1 code_g, 2 code_k, 3 code_m, 4
                 ' code_t, 5 code_t2, 6 code_v1, 7 code_v2. Reordering the SELECT changes every
                 ' line below. code_h is NULL, read as 0, when code_hasab has no matching account.
-                cm44.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
-                cm44.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
-                cm44.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
-                cm44.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
-                cm44.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
-                cm44.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
-                cm44.Parameters.AddWithValue("@mab_bad", eidi)
-                cm44.Parameters.AddWithValue("@mab_bas", 0)
-                cm44.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
-                cm44.Parameters.AddWithValue("@shomare", 0)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bad", eidi)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bas", 0)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@shomare", 0)
                 ' Sub-account fields are set only when code_v2 is positive. Otherwise code_h_m and
                 ' name_h_m are empty, not the account's own code and name as in the per-row lines.
                 If Val(dt_bd.Rows(0)(7).ToString) > 0 Then
-                    cm44.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
                     Dim dt_hm1 As New DataTable
                     dt_hm1 = objDbfunctions.FunQry(" select name_m from zirgroh_vabaste where  code_a='" & code_a _
                                     & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   salmali='" & id_salmali & "' and  code_groh='" & Val(dt_bd.Rows(0)(6).ToString) & "' and  code_m='" & Val(dt_bd.Rows(0)(7).ToString) & "' ", ClsFunction.DataType.DataTable)
                     If dt_hm1.Rows.Count > 0 Then
-                        cm44.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
                     Else
-                        cm44.Parameters.AddWithValue("@name_h_m", "")
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                     End If
                 Else
-                    cm44.Parameters.AddWithValue("@code_h_m", "")
-                    cm44.Parameters.AddWithValue("@name_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                 End If
-                cm44.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
-                cm44.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
-                cm44.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
-                cm44.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
 
-                cm44.Parameters.AddWithValue("@code_a", code_a)
-                cm44.Parameters.AddWithValue("@code_sh", code_sh)
-                cm44.Parameters.AddWithValue("@code_b", code_b)
-                cm44.Parameters.AddWithValue("@code_da", code_da)
-                cm44.Parameters.AddWithValue("@code_dy", code_dy)
-                cm44.ExecuteNonQuery()
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_a", code_a)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_sh", code_sh)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_b", code_b)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_da", code_da)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_dy", code_dy)
+                com_sanad2_insert_bd.ExecuteNonQuery()
             Else
                 ' With no account to post to, the amount is zeroed so the credit line does not
                 ' include a deduction that has no debit line.
@@ -241,48 +241,48 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                                         " ORDER BY p_av_moarefi_kosorat.name_kosorat", ClsFunction.DataType.DataTable)
             ' Uses the same column layout and sub-account rule as the sepordeBarhogog line above.
             If dt_bd.Rows.Count > 0 Then
-                Dim cm44 As New SqlClient.SqlCommand
-                cm44.Connection = ClsFunction.setcon()
+                Dim com_sanad2_insert_bd As New SqlClient.SqlCommand
+                com_sanad2_insert_bd.Connection = ClsFunction.setcon()
 
-                cm44.CommandText = com_sanad2_insert_text
-                cm44.Parameters.AddWithValue("@salmali", id_salmali)
-                cm44.Parameters.AddWithValue("@code_s", code_s)
-                cm44.Parameters.AddWithValue("@r", max_row(code_s))
-                cm44.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
-                cm44.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
-                cm44.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
-                cm44.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
-                cm44.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
-                cm44.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
-                cm44.Parameters.AddWithValue("@mab_bad", bime)
-                cm44.Parameters.AddWithValue("@mab_bas", 0)
-                cm44.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
-                cm44.Parameters.AddWithValue("@shomare", 0)
+                com_sanad2_insert_bd.CommandText = com_sanad2_insert_text
+                com_sanad2_insert_bd.Parameters.AddWithValue("@salmali", id_salmali)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_s", code_s)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@r", max_row(code_s))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bad", bime)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bas", 0)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@shomare", 0)
                 If Val(dt_bd.Rows(0)(7).ToString) > 0 Then
-                    cm44.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
                     Dim dt_hm1 As New DataTable
                     dt_hm1 = objDbfunctions.FunQry(" select name_m from zirgroh_vabaste where  code_a='" & code_a _
                                     & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   salmali='" & id_salmali & "' and  code_groh='" & Val(dt_bd.Rows(0)(6).ToString) & "' and  code_m='" & Val(dt_bd.Rows(0)(7).ToString) & "' ", ClsFunction.DataType.DataTable)
                     If dt_hm1.Rows.Count > 0 Then
-                        cm44.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
                     Else
-                        cm44.Parameters.AddWithValue("@name_h_m", "")
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                     End If
                 Else
-                    cm44.Parameters.AddWithValue("@code_h_m", "")
-                    cm44.Parameters.AddWithValue("@name_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                 End If
-                cm44.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
-                cm44.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
-                cm44.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
-                cm44.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
 
-                cm44.Parameters.AddWithValue("@code_a", code_a)
-                cm44.Parameters.AddWithValue("@code_sh", code_sh)
-                cm44.Parameters.AddWithValue("@code_b", code_b)
-                cm44.Parameters.AddWithValue("@code_da", code_da)
-                cm44.Parameters.AddWithValue("@code_dy", code_dy)
-                cm44.ExecuteNonQuery()
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_a", code_a)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_sh", code_sh)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_b", code_b)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_da", code_da)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_dy", code_dy)
+                com_sanad2_insert_bd.ExecuteNonQuery()
             Else
                 bime = 0
             End If
@@ -307,48 +307,48 @@ Partial Public Class M_Frm_As_Asnad_Riz_Sabt
                                 " and p_av_moarefi_kosorat.code_a='" & code_a & "'  and p_av_moarefi_kosorat.code_sh='" & code_sh & "' and p_av_moarefi_kosorat.code_b='" & code_b & "' and p_av_moarefi_kosorat.code_da='" & code_da & "' and p_av_moarefi_kosorat.code_dy='" & code_dy & "' " & _
                                         " ORDER BY p_av_moarefi_kosorat.name_kosorat", ClsFunction.DataType.DataTable)
             If dt_bd.Rows.Count > 0 Then
-                Dim cm44 As New SqlClient.SqlCommand
-                cm44.Connection = ClsFunction.setcon()
+                Dim com_sanad2_insert_bd As New SqlClient.SqlCommand
+                com_sanad2_insert_bd.Connection = ClsFunction.setcon()
 
-                cm44.CommandText = com_sanad2_insert_text
-                cm44.Parameters.AddWithValue("@salmali", id_salmali)
-                cm44.Parameters.AddWithValue("@code_s", code_s)
-                cm44.Parameters.AddWithValue("@r", max_row(code_s))
-                cm44.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
-                cm44.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
-                cm44.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
-                cm44.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
-                cm44.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
-                cm44.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
-                cm44.Parameters.AddWithValue("@mab_bad", maliat)
-                cm44.Parameters.AddWithValue("@mab_bas", 0)
-                cm44.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
-                cm44.Parameters.AddWithValue("@shomare", 0)
+                com_sanad2_insert_bd.CommandText = com_sanad2_insert_text
+                com_sanad2_insert_bd.Parameters.AddWithValue("@salmali", id_salmali)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_s", code_s)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@r", max_row(code_s))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_h", Val(dt_bd.Rows(0)(0).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_g", Val(dt_bd.Rows(0)(1).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_k", Val(dt_bd.Rows(0)(2).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_m", Val(dt_bd.Rows(0)(3).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t", Val(dt_bd.Rows(0)(4).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@sharh_articl", Trim(M_Frm_As_Pardakht_Hogog1A.t7.Text))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bad", maliat)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@mab_bas", 0)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@noe_atf", M_Frm_As_Pardakht_Hogog1A.noe_atf)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@shomare", 0)
                 If Val(dt_bd.Rows(0)(7).ToString) > 0 Then
-                    cm44.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", Trim(dt_bd.Rows(0)(0).ToString.Trim & dt_bd.Rows(0)(6).ToString.Trim & dt_bd.Rows(0)(7).ToString.Trim))
                     Dim dt_hm1 As New DataTable
                     dt_hm1 = objDbfunctions.FunQry(" select name_m from zirgroh_vabaste where  code_a='" & code_a _
                                     & "'  and code_sh='" & code_sh & "' and code_b='" & code_b & "' and code_da='" & code_da & "' and code_dy='" & code_dy & "'   and   salmali='" & id_salmali & "' and  code_groh='" & Val(dt_bd.Rows(0)(6).ToString) & "' and  code_m='" & Val(dt_bd.Rows(0)(7).ToString) & "' ", ClsFunction.DataType.DataTable)
                     If dt_hm1.Rows.Count > 0 Then
-                        cm44.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", Trim(dt_hm1.Rows(0)(0).ToString))
                     Else
-                        cm44.Parameters.AddWithValue("@name_h_m", "")
+                        com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                     End If
                 Else
-                    cm44.Parameters.AddWithValue("@code_h_m", "")
-                    cm44.Parameters.AddWithValue("@name_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@code_h_m", "")
+                    com_sanad2_insert_bd.Parameters.AddWithValue("@name_h_m", "")
                 End If
-                cm44.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
-                cm44.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
-                cm44.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
-                cm44.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_t2", Val(dt_bd.Rows(0)(5).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_goroh", Val(dt_bd.Rows(0)(6).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_zirgoroh", Val(dt_bd.Rows(0)(7).ToString))
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_mh", Val(dt_bd.Rows(0)(6).ToString & dt_bd.Rows(0)(7).ToString))
 
-                cm44.Parameters.AddWithValue("@code_a", code_a)
-                cm44.Parameters.AddWithValue("@code_sh", code_sh)
-                cm44.Parameters.AddWithValue("@code_b", code_b)
-                cm44.Parameters.AddWithValue("@code_da", code_da)
-                cm44.Parameters.AddWithValue("@code_dy", code_dy)
-                cm44.ExecuteNonQuery()
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_a", code_a)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_sh", code_sh)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_b", code_b)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_da", code_da)
+                com_sanad2_insert_bd.Parameters.AddWithValue("@code_dy", code_dy)
+                com_sanad2_insert_bd.ExecuteNonQuery()
             Else
                 maliat = 0
             End If
