@@ -62,7 +62,7 @@ Public Class VillageBudgetTests
         Exec("delete from dehyari where code_dy='75001'; delete from astan where code_a='71'; delete from shahrastan where code_a='71'; delete from bakhsh where code_a='71'; delete from dahastan where code_a='71'")
     End Sub
 
-    ' Item 3: a village typed in "مدیریت دهیاری", its province, county, district and rural district
+    ' A village typed in "مدیریت دهیاری", its province, county, district and rural district
     ' defined with F1 in their code boxes, is listed once saved.
     <Fact>
     Public Sub SavedVillageIsListed()
@@ -123,7 +123,7 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 8: the approved current expense of a village's account (its expense group 7, a service
+    ' The approved current expense of a village's account (its expense group 7, a service
     ' function, code_k 2: code_k 1 has no related level in a village) is typed into its related sub-group (Form_Budget_M_Hazine_JariE99, column 11 of the approved expense
     ' window); registering the approved budget issues its voucher, which debits the approved revenue
     ' (group 6) and credits the budget account of that expense (code_k raised by 3, its code with it).
@@ -175,7 +175,7 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 9: the village's settlement, form 9 (previewed), shows what its revenue line (group 6,
+    ' The village's settlement, form 9 (previewed), shows what its revenue line (group 6,
     ' the village's revenue group) received by the date.
     <Fact>
     Public Sub VillageSettlementShowsTheVillageRevenue()
@@ -212,7 +212,7 @@ Public Class VillageBudgetTests
         Assert.True({"602001001:7000"}.SequenceEqual(got), String.Join(",", got) & " / " & String.Join(" / ", seen))
     End Sub
 
-    ' Item 9: the village's credit ledger of a year from 1402 takes its account from the picker
+    ' The village's credit ledger of a year from 1402 takes its account from the picker
     ' ("انتخاب حساب", ButtonX5) among the kind chosen, here its revenue (group 6), and shows the
     ' approved budget and what was received.
     <Fact>
@@ -244,7 +244,7 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 9: the monthly statistics of a village from its revenue head (group 6, approved in
+    ' The monthly statistics of a village from its revenue head (group 6, approved in
     ' budje_pishnahadi_daramad) to its expense head (group 7, approved in budje_pishnahadi_hazinejari)
     ' compare each budget with what was received or spent.
     <Fact>
@@ -284,7 +284,7 @@ Public Class VillageBudgetTests
         End Try
     End Sub
 
-    ' Item 9: an amount typed into the supplement ("ثبت متمم بودجه") adds to the approved budget
+    ' An amount typed into the supplement ("ثبت متمم بودجه") adds to the approved budget
     ' that the credit ledger shows remaining.
     <Fact>
     Public Sub SupplementAddsToTheRemainingBudget()
