@@ -67,7 +67,7 @@ Public Class BudgetTests
             Dim seen = ClickThrough(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
                 Sub(f)
                     Dim combo = Ctl(Of Control)(f, "ComboBoxEx1")
-                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    combo.Text = Member(f, "ComboItem1").Text
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                     Assert.Equal("عوارض ساختمانی", g.Rows(0).Cells(1).Value.ToString().Trim())
                     g.CurrentCell = g.Rows(0).Cells(2)
@@ -90,13 +90,13 @@ Public Class BudgetTests
             Dim seen = ClickThrough(w.Item("ثبتبودجهمصوبToolStripMenuItem"),
                 Sub(f)
                     Dim combo = Ctl(Of Control)(f, "ComboBoxEx1")
-                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    combo.Text = Member(f, "ComboItem1").Text
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                     g.CurrentCell = g.Rows(0).Cells(2)
                     Typing(g, "5000000")
                     Press(f, "SaveToolStripButton")
-                    combo.Text = CType(Member(f, "ComboItem2"), Object).Text
-                    combo.Text = CType(Member(f, "ComboItem1"), Object).Text
+                    combo.Text = Member(f, "ComboItem2").Text
+                    combo.Text = Member(f, "ComboItem1").Text
                     Press(f, "ToolStripButton3")
                 End Sub)
             Dim line = Query("select mab_m from boje where salmali=@y and code_g=7 and code_dy='0'", args:={"@y", y})
@@ -150,7 +150,7 @@ Public Class BudgetTests
             Dim picker As FolderBrowserDialog = Nothing
             seen.AddRange(ClickThrough(w.Item("jariMosavab"),
                 Sub(f)
-                    Ctl(Of Control)(f, "ComboBoxEx1").Text = CType(Member(f, "ComboItem2"), Object).Text
+                    Ctl(Of Control)(f, "ComboBoxEx1").Text = Member(f, "ComboItem2").Text
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                     g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).First(Function(x) Bound(x, "code_g") = "8" AndAlso Bound(x, "code_t2") = "1").Cells(5)
                     Typing(g, "1200000")

@@ -299,7 +299,7 @@ Public Class VillageBudgetTests
             Voucher(y, "حقوق", {"801001001", 8, 1, 1, 1, 250000, 0}, {"101001", 1, 1, 1, 0, 0, 250000})
             Dim seen = ClickThrough(w.Item("ثبتمتممبودجهToolStripMenuItem"),
                 Sub(f)
-                    Ctl(Of Control)(f, "ComboBoxEx1").Text = CType(Member(f, "ComboItem2"), Object).Text
+                    Ctl(Of Control)(f, "ComboBoxEx1").Text = Member(f, "ComboItem2").Text
                     Dim g = Ctl(Of DataGridView)(f, "DataGridView1")
                     g.CurrentCell = g.Rows(0).Cells(2)
                     Typing(g, "200000")
