@@ -169,17 +169,14 @@ public static class Catalog
         using (var r = cmd.ExecuteReader())
             while (r.Read())
                 t.Cols.Add(new ColDef { Name = r.GetString(1), Type = SqlType.Parse(r.IsDBNull(2) ? "" : r.GetString(2)), NotNull = r.GetInt32(3) != 0, Default = r.IsDBNull(4) ? null : r.GetString(4), Pk = r.GetInt32(5) });
-        if (schema != "temp" || true)
+        try
         {
-            try
-            {
-                cmd.CommandText = $"SELECT col, seed, incr FROM {schema}.__identity WHERE tbl=@n";
-                cmd.Parameters.AddWithValue("@n", real);
-                using var r = cmd.ExecuteReader();
-                if (r.Read()) { t.IdentityCol = r.GetString(0); t.Seed = r.GetInt64(1); t.Incr = r.GetInt64(2); var ic = t.Col(t.IdentityCol); if (ic != null) ic.NotNull = true; }
-            }
-            catch (SqliteException) { }
+            cmd.CommandText = $"SELECT col, seed, incr FROM {schema}.__identity WHERE tbl=@n";
+            cmd.Parameters.AddWithValue("@n", real);
+            using var r = cmd.ExecuteReader();
+            if (r.Read()) { t.IdentityCol = r.GetString(0); t.Seed = r.GetInt64(1); t.Incr = r.GetInt64(2); var ic = t.Col(t.IdentityCol); if (ic != null) ic.NotNull = true; }
         }
+        catch (SqliteException) { }
         return t;
     }
 
