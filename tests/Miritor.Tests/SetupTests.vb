@@ -70,9 +70,9 @@ Partial Public Class PayrollTests
         Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim post As String = "پست " & tag
         SignIn()
-        Dim b As Integer = CInt(Query("select isnull(max(id),0) from p_vahed_sazemani where code_dy=@p0", Scope).Rows(0)(0))
-        Dim units As String(,) = {{CStr(b + 1), "اداره " & tag, "-1", "0"}, {CStr(b + 2), "قدیمی " & tag, CStr(b + 3), "2"},
-                                  {CStr(b + 3), "جدید " & tag, CStr(b + 1), "1"}, {CStr(b + 4), "زیرواحد " & tag, CStr(b + 2), "3"}}
+        Dim lastId As Integer = CInt(Query("select isnull(max(id),0) from p_vahed_sazemani where code_dy=@p0", Scope).Rows(0)(0))
+        Dim units As String(,) = {{CStr(lastId + 1), "اداره " & tag, "-1", "0"}, {CStr(lastId + 2), "قدیمی " & tag, CStr(lastId + 3), "2"},
+                                  {CStr(lastId + 3), "جدید " & tag, CStr(lastId + 1), "1"}, {CStr(lastId + 4), "زیرواحد " & tag, CStr(lastId + 2), "3"}}
         For i As Integer = 0 To 3
             Query("insert into p_vahed_sazemani(id,nod_name,ParentId,sath,code_a,code_sh,code_b,code_da,code_dy,flag,Sabt) values(@p0,@p1,@p2,@p3,'0','0','0','0',@p4,0,1)", units(i, 0), units(i, 1), units(i, 2), units(i, 3), Scope)
         Next
@@ -80,7 +80,7 @@ Partial Public Class PayrollTests
         Try
             Payroll(Window(Of Frm_Main_payroll)(Sub(main) Click(main, "واحدهایسازمانیToolStripMenuItem")),
                     Window(Of B_Frm_Vahede_sazemani)(Sub(f)
-                                                         Dim node As TreeNode = Field(Of TreeView)(f, "TreeView1").Nodes.Find(CStr(b + 4), True).Single()
+                                                         Dim node As TreeNode = Field(Of TreeView)(f, "TreeView1").Nodes.Find(CStr(lastId + 4), True).Single()
                                                          placed = node.Parent.Name & "/" & node.Parent.Parent.Name
                                                          f.Close()
                                                      End Sub),
@@ -100,13 +100,13 @@ Partial Public Class PayrollTests
                                                         Click(f, "saveToolStripButton")
                                                         f.Close()
                                                     End Sub))
-            Assert.Equal(CStr(b + 2) & "/" & CStr(b + 3), placed)
+            Assert.Equal(CStr(lastId + 2) & "/" & CStr(lastId + 3), placed)
             Dim rows As DataTable = Query("select id_vahed from p_poste_sazemani where name_post=@p0 and code_dy=@p1", post, Scope)
             Assert.True(rows.Rows.Count = 1, String.Join(" / ", Shown))
-            Assert.Equal(b + 4, CInt(rows.Rows(0)(0)))
+            Assert.Equal(lastId + 4, CInt(rows.Rows(0)(0)))
         Finally
             Query("delete from p_poste_sazemani where name_post=@p0 and code_dy=@p1", post, Scope)
-            Query("delete from p_vahed_sazemani where id>@p0 and id<=@p1 and code_dy=@p2", CStr(b), CStr(b + 4), Scope)
+            Query("delete from p_vahed_sazemani where id>@p0 and id<=@p1 and code_dy=@p2", CStr(lastId), CStr(lastId + 4), Scope)
         End Try
     End Sub
 
