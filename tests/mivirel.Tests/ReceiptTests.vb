@@ -12,7 +12,7 @@ Public Class ReceiptTests
         For Each ch As Char In text
             Dim e As New KeyPressEventArgs(ch)
             GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e})
-            If Not e.Handled AndAlso e.KeyChar <> ChrW(0) Then
+            If Not e.Handled AndAlso e.KeyChar <> ControlChars.NullChar Then
                 box.SelectionStart = box.TextLength
                 box.SelectionLength = 0
                 box.SelectedText = CStr(e.KeyChar)
