@@ -21,20 +21,20 @@ Partial Public Class Form_havala_masraf_dakhalia
             da.Fill(ds, "kala")
 
             Dim b As Integer = 0
-            Dim d As Integer = 0
-            Dim f As Integer = 0
-            Dim t As Integer
+            Dim found As Integer = 0
+            Dim tedad As Integer = 0
+            Dim satr As Integer
             For b = 0 To ds.Tables("kala").Rows.Count - 1
                 ' An item code is columns 0 and 1 of kala, each trimmed and joined. For example,
-                ' "12" and "345" match "12345" typed in column 3. f counts how many rows match, so
+                ' "12" and "345" match "12345" typed in column 3. tedad counts how many rows match, so
                 ' duplicate codes are detected.
                 If Trim(Trim(ds.Tables("kala").Rows(b).Item(0).ToString) & Trim(ds.Tables("kala").Rows(b).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    d = 1
-                    t = b
-                    f = f + 1
+                    found = 1
+                    satr = b
+                    tedad = tedad + 1
                 End If
             Next
-            If d = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -50,11 +50,11 @@ Partial Public Class Form_havala_masraf_dakhalia
             End If
             ' Only a single match fills the row. Several matches clear the row and open
             ' Form_select_kalaa, filtered by code_k, so the user can pick one.
-            If f = 1 Then
-                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(t).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(t).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(9).Value = Trim(ds.Tables("kala").Rows(t).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(t).Item(1).ToString)
+            If tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(9).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                 test_code_kala = True
                 ' Form_kardaks_kalaa1 is reset with new1, given the warehouse, item code parts and
                 ' date, and then run. Its m_v_m, rounded to two places, becomes the unit price in
@@ -104,17 +104,17 @@ Partial Public Class Form_havala_masraf_dakhalia
             da.Fill(ds, "kala")
 
             Dim b As Integer = 0
-            Dim d As Integer = 0
-            Dim f As Integer = 0
-            Dim t As Integer
+            Dim found As Integer = 0
+            Dim tedad As Integer = 0
+            Dim satr As Integer
             For b = 0 To ds.Tables("kala").Rows.Count - 1
                 If Trim(Trim(ds.Tables("kala").Rows(b).Item(0).ToString) & Trim(ds.Tables("kala").Rows(b).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(3).Value.ToString) Then
-                    d = 1
-                    t = b
-                    f = f + 1
+                    found = 1
+                    satr = b
+                    tedad = tedad + 1
                 End If
             Next
-            If d = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -126,11 +126,11 @@ Partial Public Class Form_havala_masraf_dakhalia
                 DataGridView1.CurrentRow.Cells(10).Value = 0
                 Return False
             End If
-            If f = 1 Then
-                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(t).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(t).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(9).Value = Trim(ds.Tables("kala").Rows(t).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(t).Item(1).ToString)
+            If tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(4).Value = Trim(ds.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(9).Value = Trim(ds.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(10).Value = Trim(ds.Tables("kala").Rows(satr).Item(1).ToString)
                 test_code_kala1 = True
                 Form_kardaks_kalaa1.new1()
                 Form_kardaks_kalaa1.TextBox6.Text = Val(DataGridView1.CurrentRow.Cells(1).Value.ToString)
