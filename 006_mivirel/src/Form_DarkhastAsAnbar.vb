@@ -234,22 +234,22 @@ Partial Public Class Form_DarkhastAsAnbar
             da.SelectCommand.CommandText = "SELECT *FROM kala where     ( salmali='" & codesalmali & "')  and code1 in ( select code from groh_kala where  salmali='" & codesalmali & "'  and (khadamat<>'1' )  )"
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            Dim d As Integer = 0
+            Dim found As Integer = 0
             Dim r As Integer
-            Dim c As Integer = 0
+            Dim tedad As Integer = 0
             For a = 0 To (ds.Tables("kala").Rows.Count - 1)
                 ' An entered code matches when it equals the item's first two columns trimmed and
                 ' joined. For example, "12" and "345" give "12345". Since "1" and "2345" also give
                 ' "12345", matches are counted rather than stopping at the first one.
                 If Trim(Trim(ds.Tables("kala").Rows(a).Item(0).ToString) & Trim(ds.Tables("kala").Rows(a).Item(1).ToString)) = Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    d = 1
+                    found = 1
                     r = a
-                    c = c + 1
+                    tedad = tedad + 1
                 End If
             Next
             ' With no match, the code is reset to 0 and the name, unit and group codes are
             ' blanked, so the row carries no stale item data.
-            If d = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -260,7 +260,7 @@ Partial Public Class Form_DarkhastAsAnbar
                 Me.DataGridView1.CurrentRow.Cells(5).Value = 0
                 Me.DataGridView1.CurrentRow.Cells(6).Value = 0
                 Return False
-            ElseIf c = 1 Then
+            ElseIf tedad = 1 Then
                 Me.DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(r).Item(2).ToString)
                 Me.DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(r).Item(3).ToString)
                 Me.DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(r).Item(0).ToString)
@@ -294,17 +294,17 @@ Partial Public Class Form_DarkhastAsAnbar
             da.SelectCommand.CommandText = " SELECT * FROM kala where     ( salmali='" & codesalmali & "')  and code1 in ( select code from groh_kala where  salmali='" & codesalmali & "'  and (khadamat<>'1' )  ) "
             da.SelectCommand.CommandType = CommandType.Text
             da.Fill(ds, "kala")
-            Dim d As Integer = 0
+            Dim found As Integer = 0
             Dim r As Integer
-            Dim c As Integer = 0
+            Dim tedad As Integer = 0
             For a = 0 To (ds.Tables("kala").Rows.Count - 1)
                 If Trim(Trim(ds.Tables("kala").Rows(a).Item(0).ToString) & Trim(ds.Tables("kala").Rows(a).Item(1).ToString)) = Trim(Me.DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    d = 1
+                    found = 1
                     r = a
-                    c = c + 1
+                    tedad = tedad + 1
                 End If
             Next
-            If d = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -315,7 +315,7 @@ Partial Public Class Form_DarkhastAsAnbar
                 Me.DataGridView1.CurrentRow.Cells(5).Value = 0
                 Me.DataGridView1.CurrentRow.Cells(6).Value = 0
                 Return False
-            ElseIf c = 1 Then
+            ElseIf tedad = 1 Then
                 Me.DataGridView1.CurrentRow.Cells(2).Value = Trim(ds.Tables("kala").Rows(r).Item(2).ToString)
                 Me.DataGridView1.CurrentRow.Cells(7).Value = Trim(ds.Tables("kala").Rows(r).Item(3).ToString)
                 Me.DataGridView1.CurrentRow.Cells(5).Value = Trim(ds.Tables("kala").Rows(r).Item(0).ToString)
