@@ -350,33 +350,33 @@ Partial Public Class Form_entegal_anbar_r1
 
             Dim sdaa As New SqlDataAdapter
             Dim dss As New DataSet
-            Dim t As Integer
+            Dim found As Integer
             Dim m As Integer
-            Dim z As Integer
-            Dim n As Integer
+            Dim satr As Integer
+            Dim tedad As Integer
             sdaa.SelectCommand = New SqlCommand
             sdaa.SelectCommand.Connection = My.Forms.Form_voroda.con
             sdaa.SelectCommand.CommandText = " SELECT *    FROM kala where  ( salmali='" & codesalmali & "') and code1 in ( select code from groh_kala where  salmali='" & codesalmali & "'  and (amval<>'1' or amval is null)) "
 
             sdaa.SelectCommand.CommandType = CommandType.Text
             sdaa.Fill(dss, "kala")
-            t = 0
-            n = 0
+            found = 0
+            tedad = 0
             For m = 0 To dss.Tables("kala").Rows.Count - 1
                 ' A code is the trimmed first column joined to the trimmed second, e.g. "12" and
                 ' "034" give "12034". "1" and "2034" give the same text, which is why more than
                 ' one row can match.
                 If Trim(Trim(dss.Tables("kala").Rows(m).Item(0).ToString) & Trim(dss.Tables("kala").Rows(m).Item(1).ToString)) = Trim(DataGridView1.CurrentRow.Cells(1).Value.ToString) Then
-                    t = 1
+                    found = 1
 
-                    z = m
-                    n = n + 1
+                    satr = m
+                    tedad = tedad + 1
                 End If
             Next
 
 
             ' No match: the row is cleared and focus will return to this cell.
-            If t = 0 Then
+            If found = 0 Then
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.White
                 j = DataGridView1.CurrentCell.RowIndex
                 k = DataGridView1.CurrentCell.ColumnIndex
@@ -387,11 +387,11 @@ Partial Public Class Form_entegal_anbar_r1
                 DataGridView1.CurrentRow.Cells(7).Value = 0
                 DataGridView1.CurrentRow.Cells(8).Value = 0
                 test_code_kala = False
-            ElseIf n = 1 Then
-                DataGridView1.CurrentRow.Cells(2).Value = Trim(dss.Tables("kala").Rows(z).Item(2).ToString)
-                DataGridView1.CurrentRow.Cells(3).Value = Trim(dss.Tables("kala").Rows(z).Item(3).ToString)
-                DataGridView1.CurrentRow.Cells(7).Value = Trim(dss.Tables("kala").Rows(z).Item(0).ToString)
-                DataGridView1.CurrentRow.Cells(8).Value = Trim(dss.Tables("kala").Rows(z).Item(1).ToString)
+            ElseIf tedad = 1 Then
+                DataGridView1.CurrentRow.Cells(2).Value = Trim(dss.Tables("kala").Rows(satr).Item(2).ToString)
+                DataGridView1.CurrentRow.Cells(3).Value = Trim(dss.Tables("kala").Rows(satr).Item(3).ToString)
+                DataGridView1.CurrentRow.Cells(7).Value = Trim(dss.Tables("kala").Rows(satr).Item(0).ToString)
+                DataGridView1.CurrentRow.Cells(8).Value = Trim(dss.Tables("kala").Rows(satr).Item(1).ToString)
                 Dim K_A As Double
                 test_code_kala = True
 
