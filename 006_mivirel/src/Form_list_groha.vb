@@ -8,7 +8,7 @@ Public Class Form_list_groha
     Public noe As Integer
     Private Sub Form10_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim sa As New SqlDataAdapter
-        Dim d As New DataSet
+        Dim ds As New DataSet
 
         sa.SelectCommand = New SqlCommand
         sa.SelectCommand.Connection = Form_voroda.con
@@ -28,12 +28,12 @@ Public Class Form_list_groha
             sa.SelectCommand.CommandText = "SELECT code , name FROM groh_kala  where ( salmali=@salmali ) and (amval='1' ) and code  in (SELECT code1 from kala where ( salmali=@salmali) ) "
         End If
         sa.SelectCommand.CommandType = CommandType.Text
-        sa.Fill(d, "groh_kala")
+        sa.Fill(ds, "groh_kala")
         ' Must be off before binding, or the grid would add its own columns beside the two
         ' designer columns bound below.
         Me.DataGridView1.AutoGenerateColumns = False
         Dim mReportView As DataView
-        mReportView = New DataView(d.Tables("groh_kala"))
+        mReportView = New DataView(ds.Tables("groh_kala"))
         mReportView.Sort = "code"
         DataGridView1.DataSource = mReportView
         DataGridView1.Columns(0).DataPropertyName = "code"
@@ -62,7 +62,7 @@ Public Class Form_list_groha
         Me.TextBox1.Clear()
         Me.TextBox2.Clear()
 
-        d = Nothing
+        ds = Nothing
 
         ' Focus starts on the grid so Enter picks the first row right away.
         Me.ActiveControl = Me.DataGridView1
@@ -84,7 +84,7 @@ Public Class Form_list_groha
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
         Dim sa As New SqlDataAdapter
-        Dim d As New DataSet
+        Dim ds As New DataSet
         sa.SelectCommand = New SqlCommand
         sa.SelectCommand.Connection = Form_voroda.con
 
@@ -110,10 +110,10 @@ Public Class Form_list_groha
         sa.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
 
         sa.SelectCommand.CommandType = CommandType.Text
-        sa.Fill(d, "groh_kala")
+        sa.Fill(ds, "groh_kala")
         Me.DataGridView1.AutoGenerateColumns = False
         Dim mReportView As DataView
-        mReportView = New DataView(d.Tables("groh_kala"))
+        mReportView = New DataView(ds.Tables("groh_kala"))
         mReportView.Sort = "code"
         DataGridView1.DataSource = mReportView
         DataGridView1.Columns(0).DataPropertyName = "code"
@@ -124,13 +124,13 @@ Public Class Form_list_groha
             ' to the grid.
             DataGridView1.CurrentRow.Selected = False
         End If
-        d = Nothing
+        ds = Nothing
 
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         Dim sa As New SqlDataAdapter
-        Dim d As New DataSet
+        Dim ds As New DataSet
         sa.SelectCommand = New SqlCommand
         sa.SelectCommand.Connection = Form_voroda.con
 
@@ -156,10 +156,10 @@ Public Class Form_list_groha
 
 
         sa.SelectCommand.CommandType = CommandType.Text
-        sa.Fill(d, "groh_kala")
+        sa.Fill(ds, "groh_kala")
         Me.DataGridView1.AutoGenerateColumns = False
         Dim mReportView As DataView
-        mReportView = New DataView(d.Tables("groh_kala"))
+        mReportView = New DataView(ds.Tables("groh_kala"))
         mReportView.Sort = "code"
         DataGridView1.DataSource = mReportView
         DataGridView1.Columns(0).DataPropertyName = "code"
