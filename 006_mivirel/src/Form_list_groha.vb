@@ -88,23 +88,23 @@ Public Class Form_list_groha
         sa.SelectCommand = New SqlCommand
         sa.SelectCommand.Connection = Form_voroda.con
 
-        Dim b As String
-        b = ""
+        Dim shart As String
+        shart = ""
         If Form_gozarsh_anbar.Visible = True Then
             ' The prefix ends in "and" so it can sit directly before the next condition. With no
             ' report form visible it stays empty and all groups qualify.
-            b = " (amval<>'1' or amval is null)  and  "
+            shart = " (amval<>'1' or amval is null)  and  "
         End If
         If Form_gozarsh_amval.Visible = True Then
-            b = " (amval='1')  and  "
+            shart = " (amval='1')  and  "
         End If
         If Me.TextBox1.Text <> "" Then
             ' Substring match on the code, so "12" also lists 112 and 120. Unlike the Shown query,
             ' this list does not require the group to have items in kala.
-            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala where " & b & "  (code like '%' + @code + '%') and salmali=@salmali"
+            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala where " & shart & "  (code like '%' + @code + '%') and salmali=@salmali"
             sa.SelectCommand.Parameters.AddWithValue("@code", Trim(Me.TextBox1.Text))
         Else
-            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala  where " & b & "  salmali=@salmali"
+            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala  where " & shart & "  salmali=@salmali"
             sa.SelectCommand.CommandType = CommandType.Text
         End If
         sa.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
@@ -134,22 +134,22 @@ Public Class Form_list_groha
         sa.SelectCommand = New SqlCommand
         sa.SelectCommand.Connection = Form_voroda.con
 
-        Dim b As String
-        b = ""
+        Dim shart As String
+        shart = ""
         If Form_gozarsh_anbar.Visible = True Then
-            b = " (amval<>'1' or amval is null)  and  "
+            shart = " (amval<>'1' or amval is null)  and  "
         End If
         If Form_gozarsh_amval.Visible = True Then
-            b = " (amval='1')  and  "
+            shart = " (amval='1')  and  "
         End If
 
         If Me.TextBox2.Text <> "" Then
             ' % and _ typed in the name box act as LIKE wildcards, since the text goes into the
             ' pattern unchanged.
-            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala where " & b & " (name like '%' + @name + '%') and salmali=@salmali"
+            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala where " & shart & " (name like '%' + @name + '%') and salmali=@salmali"
             sa.SelectCommand.Parameters.AddWithValue("@name", Me.TextBox2.Text)
         Else
-            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala  where " & b & " salmali=@salmali"
+            sa.SelectCommand.CommandText = "SELECT *  FROM groh_kala  where " & shart & " salmali=@salmali"
             sa.SelectCommand.CommandType = CommandType.Text
         End If
         sa.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali & "")
