@@ -32,13 +32,13 @@ Partial Public Class Form_chek_moshtary_a
             ' The count is the grid row count, taken after the grid is refilled, so it matches the
             ' rows shown.
             TextBox3.Text = DataGridView3.Rows.Count
-            Dim s As Double = 0
+            Dim sum As Double = 0
             For i = 0 To DataGridView3.Rows.Count - 1
                 ' Column 1 holds the amount as a Double (parsed with Val), so this sums numbers,
                 ' not strings. Example: 1500000 and 250000 give 1750000 in TextBox6.
-                s = s + DataGridView3.Rows(i).Cells(1).Value
+                sum = sum + DataGridView3.Rows(i).Cells(1).Value
             Next i
-            TextBox6.Text = s
+            TextBox6.Text = sum
 
             Try
                 ' When the grid is empty CurrentRow is Nothing. The inner catch absorbs that so
@@ -77,12 +77,12 @@ Partial Public Class Form_chek_moshtary_a
         End If
         Try
             TextBox7.Text = DataGridView4.Rows.Count
-            Dim s As Double = 0
+            Dim sum As Double = 0
             For i = 0 To DataGridView4.Rows.Count - 1
                 ' Same total as DataGridView3, over the handed-over cheques, shown in TextBox8.
-                s = s + DataGridView4.Rows(i).Cells(1).Value
+                sum = sum + DataGridView4.Rows(i).Cells(1).Value
             Next i
-            TextBox8.Text = s
+            TextBox8.Text = sum
 
             Try
                 DataGridView4.CurrentRow.Selected = False
@@ -129,12 +129,12 @@ Partial Public Class Form_chek_moshtary_a
         End If
         Try
             TextBox9.Text = DataGridView5.Rows.Count
-            Dim s As Double = 0
+            Dim sum As Double = 0
             For i = 0 To DataGridView5.Rows.Count - 1
                 ' Same total over the returned cheques, shown in TextBox10.
-                s = s + DataGridView5.Rows(i).Cells(1).Value
+                sum = sum + DataGridView5.Rows(i).Cells(1).Value
             Next i
-            TextBox10.Text = s
+            TextBox10.Text = sum
 
             Try
                 DataGridView5.CurrentRow.Selected = False
@@ -213,13 +213,13 @@ Partial Public Class Form_chek_moshtary_a
 
         Try
             TextBox11.Text = DataGridView6.Rows.Count
-            Dim s As Double = 0
+            Dim sum As Double = 0
             For i = 0 To DataGridView6.Rows.Count - 1
                 ' Column 1 here holds item 0 parsed with Val, unlike the other grids, where column
                 ' 1 holds item 2.
-                s = s + DataGridView6.Rows(i).Cells(1).Value
+                sum = sum + DataGridView6.Rows(i).Cells(1).Value
             Next i
-            TextBox12.Text = s
+            TextBox12.Text = sum
             Try
                 DataGridView6.CurrentRow.Selected = False
             Catch ex As Exception
