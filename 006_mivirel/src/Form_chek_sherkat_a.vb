@@ -40,13 +40,13 @@ Partial Public Class Form_chek_sherkat_a
         End If
         Try
             TextBox5.Text = CStr(DataGridView1.Rows.Count)
-            Dim z As Double = 0
+            Dim sum As Double = 0
 
             For j = 0 To DataGridView1.Rows.Count - 1
-                z = z + DataGridView1.Rows(j).Cells.Item(1).Value
+                sum = sum + DataGridView1.Rows(j).Cells.Item(1).Value
             Next
 
-            TextBox4.Text = z
+            TextBox4.Text = sum
             Try
                 DataGridView1.CurrentRow.Selected = False
             Catch ex As Exception
@@ -90,13 +90,13 @@ Partial Public Class Form_chek_sherkat_a
         End If
         Try
             TextBox1.Text = CStr(DataGridView2.Rows.Count)
-            Dim z As Double = 0
+            Dim sum As Double = 0
 
             For j = 0 To DataGridView2.Rows.Count - 1
-                z = z + DataGridView2.Rows(j).Cells.Item(1).Value
+                sum = sum + DataGridView2.Rows(j).Cells.Item(1).Value
             Next
 
-            TextBox2.Text = z
+            TextBox2.Text = sum
             Try
                 DataGridView2.CurrentRow.Selected = False
             Catch ex As Exception
@@ -139,13 +139,13 @@ Partial Public Class Form_chek_sherkat_a
         End If
         Try
             TextBox3.Text = CStr(DataGridView3.Rows.Count)
-            Dim z As Double = 0
+            Dim sum As Double = 0
 
             For j = 0 To DataGridView3.Rows.Count - 1
-                z = z + DataGridView3.Rows(j).Cells.Item(1).Value
+                sum = sum + DataGridView3.Rows(j).Cells.Item(1).Value
             Next
 
-            TextBox6.Text = z
+            TextBox6.Text = sum
             Try
                 DataGridView3.CurrentRow.Selected = False
             Catch ex As Exception
@@ -211,14 +211,14 @@ Partial Public Class Form_chek_sherkat_a
         End If
         Try
             TextBox7.Text = CStr(DataGridView4.Rows.Count)
-            Dim z As Double = 0
+            Dim sum As Double = 0
 
             For j = 0 To DataGridView4.Rows.Count - 1
                 Me.DataGridView4.Rows(j).Cells.Item(0).Value = (j + 1)
-                z = z + DataGridView4.Rows(j).Cells.Item(1).Value
+                sum = sum + DataGridView4.Rows(j).Cells.Item(1).Value
             Next
 
-            TextBox8.Text = z
+            TextBox8.Text = sum
             Try
                 DataGridView4.CurrentRow.Selected = False
             Catch ex As Exception
