@@ -175,22 +175,22 @@ Partial Public Class Form_chek_sherkat_a
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "factor_kh3")
         Dim b As Boolean
-        Dim m As String = ""
+        Dim vazeat As String = ""
 
         If ds.Tables("factor_kh3").Rows.Count > 0 Then
             For i = 0 To ds.Tables("factor_kh3").Rows.Count - 1
                 b = Val(ds.Tables("factor_kh3").Rows(i).Item(12).ToString) = 1
                 If b = True Then
-                    m = "وصول نشده"
+                    vazeat = "وصول نشده"
 
                 Else
                     b = Val(ds.Tables("factor_kh3").Rows(i).Item(12).ToString) = 2
                     If b = True Then
-                        m = "وصول شده"
+                        vazeat = "وصول شده"
                     Else
                         b = Val(ds.Tables("factor_kh3").Rows(i).Item(12).ToString) = 3
                         If b = True Then
-                            m = "برگشتی"
+                            vazeat = "برگشتی"
 
 
                         End If
@@ -203,7 +203,7 @@ Partial Public Class Form_chek_sherkat_a
                               Trim(ds.Tables("factor_kh3").Rows(i).Item(1).ToString), _
                               Trim(ds.Tables("factor_kh3").Rows(i).Item(2).ToString), _
                               Trim(ds.Tables("factor_kh3").Rows(i).Item(3).ToString), _
-                              Trim(ds.Tables("factor_kh3").Rows(i).Item(4).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(5).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(6).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(7).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(8).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(9).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(10).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(11).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(13).ToString), m)
+                              Trim(ds.Tables("factor_kh3").Rows(i).Item(4).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(5).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(6).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(7).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(8).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(9).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(10).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(11).ToString), Trim(ds.Tables("factor_kh3").Rows(i).Item(13).ToString), vazeat)
 
                 End With
             Next
