@@ -102,24 +102,24 @@ Partial Public Class Form_bastan_hasab_a
 
 
             Try
-                Dim t As Decimal
-                Dim p As Decimal
+                Dim sum_bad As Decimal
+                Dim sum_bas As Decimal
                 Dim a As Long
-                t = 0
-                p = 0
+                sum_bad = 0
+                sum_bas = 0
                 If DataGridView1.Rows.Count > 0 Then
                     For a = 0 To DataGridView1.Rows.Count - 1
-                        t = t + Val(DataGridView1.Rows.Item(a).Cells(2).Value.ToString)
-                        p = p + Val(DataGridView1.Rows.Item(a).Cells(3).Value.ToString)
+                        sum_bad = sum_bad + Val(DataGridView1.Rows.Item(a).Cells(2).Value.ToString)
+                        sum_bas = sum_bas + Val(DataGridView1.Rows.Item(a).Cells(3).Value.ToString)
                     Next
                 Else
-                    t = 0
-                    p = 0
+                    sum_bad = 0
+                    sum_bas = 0
                 End If
                 ' Commas are stripped so the text can be converted to a number before it is added
-                ' to t. If the conversion throws, sum_bad1 and sum_bas1 keep their previous text.
-                sum_bad1.Text = t + Replace(Trim(TextBox1.Text), ",", "") + Replace(Trim(TextBox3.Text), ",", "") + Replace(Trim(TextBox5.Text), ",", "")
-                sum_bas1.Text = p + Replace(Trim(TextBox2.Text), ",", "") + Replace(Trim(TextBox4.Text), ",", "") + Replace(Trim(TextBox6.Text), ",", "")
+                ' to sum_bad. If the conversion throws, sum_bad1 and sum_bas1 keep their previous text.
+                sum_bad1.Text = sum_bad + Replace(Trim(TextBox1.Text), ",", "") + Replace(Trim(TextBox3.Text), ",", "") + Replace(Trim(TextBox5.Text), ",", "")
+                sum_bas1.Text = sum_bas + Replace(Trim(TextBox2.Text), ",", "") + Replace(Trim(TextBox4.Text), ",", "") + Replace(Trim(TextBox6.Text), ",", "")
             Catch ex As Exception
             End Try
 
@@ -218,23 +218,23 @@ Partial Public Class Form_bastan_hasab_a
         DataGridView1.CurrentCell = Nothing
 
         Try
-            Dim t As Long
-            Dim p As Long
+            Dim sum_bad As Long
+            Dim sum_bas As Long
             Dim a As Long
-            t = 0
-            p = 0
+            sum_bad = 0
+            sum_bas = 0
             If DataGridView1.Rows.Count > 0 Then
                 For a = 0 To DataGridView1.Rows.Count - 1
-                    t = t + Val(DataGridView1.Rows.Item(a).Cells(2).Value.ToString)
-                    p = p + Val(DataGridView1.Rows.Item(a).Cells(3).Value.ToString)
+                    sum_bad = sum_bad + Val(DataGridView1.Rows.Item(a).Cells(2).Value.ToString)
+                    sum_bas = sum_bas + Val(DataGridView1.Rows.Item(a).Cells(3).Value.ToString)
                 Next
 
             Else
-                t = 0
-                p = 0
+                sum_bad = 0
+                sum_bas = 0
             End If
-            sum_bad1.Text = t + Replace(Trim(TextBox1.Text), ",", "") + Replace(Trim(TextBox3.Text), ",", "") + Replace(Trim(TextBox5.Text), ",", "")
-            sum_bas1.Text = p + Replace(Trim(TextBox2.Text), ",", "") + Replace(Trim(TextBox4.Text), ",", "") + Replace(Trim(TextBox6.Text), ",", "")
+            sum_bad1.Text = sum_bad + Replace(Trim(TextBox1.Text), ",", "") + Replace(Trim(TextBox3.Text), ",", "") + Replace(Trim(TextBox5.Text), ",", "")
+            sum_bas1.Text = sum_bas + Replace(Trim(TextBox2.Text), ",", "") + Replace(Trim(TextBox4.Text), ",", "") + Replace(Trim(TextBox6.Text), ",", "")
         Catch ex As Exception
         End Try
 
@@ -269,23 +269,23 @@ Partial Public Class Form_bastan_hasab_a
         DataGridView2.CurrentCell = Nothing
 
         Try
-            Dim t As Long
-            Dim p As Long
+            Dim sum_bad As Long
+            Dim sum_bas As Long
             Dim a As Long
-            t = 0
-            p = 0
+            sum_bad = 0
+            sum_bas = 0
             If DataGridView2.Rows.Count > 0 Then
                 For a = 0 To DataGridView2.Rows.Count - 1
-                    t = t + Val(DataGridView2.Rows.Item(a).Cells(2).Value.ToString)
-                    p = p + Val(DataGridView2.Rows.Item(a).Cells(3).Value.ToString)
+                    sum_bad = sum_bad + Val(DataGridView2.Rows.Item(a).Cells(2).Value.ToString)
+                    sum_bas = sum_bas + Val(DataGridView2.Rows.Item(a).Cells(3).Value.ToString)
                 Next
 
             Else
-                t = 0
-                p = 0
+                sum_bad = 0
+                sum_bas = 0
             End If
-            sum_bad2.Text = t
-            sum_bas2.Text = p
+            sum_bad2.Text = sum_bad
+            sum_bas2.Text = sum_bas
 
         Catch ex As Exception
         End Try
