@@ -7,7 +7,7 @@ Partial Public Class Form_entegal_amval
     Private Function data() As Boolean
         Dim bol As Boolean = False
 
-        Dim d, d1 As Integer
+        Dim rooz_ta_aval, rooz_ta_akhar As Integer
         Dim b_ad As SqlDataAdapter
         Dim b_ds As DataSet
 
@@ -27,8 +27,8 @@ Partial Public Class Form_entegal_amval
             b_ad.SelectCommand.Parameters.AddWithValue("@name", RTrim(Mid(namesalmali, 11, Len(namesalmali))))
             b_ad.SelectCommand.CommandType = CommandType.Text
             b_ad.Fill(b_ds, "sal_mali1")
-            d = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(2).ToString)))
-            d1 = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(3).ToString)))
+            rooz_ta_aval = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(2).ToString)))
+            rooz_ta_akhar = DateDiff(DateInterval.Day, CDate(ShamsiToMiladi(TextBox2.Text)), CDate(ShamsiToMiladi(b_ds.Tables("sal_mali1").Rows(0)(3).ToString)))
 
             ' These are plain string comparisons of the typed dates and the fiscal-year bounds.
             ' They give chronological order only when every date has the same zero-padded width.
