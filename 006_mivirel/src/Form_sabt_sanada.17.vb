@@ -9,7 +9,7 @@ Partial Public Class Form_sabt_sanada
     ''' them from chek_nazde_sandog.
     ''' </summary>
     Private Sub ne_sabt_chek_moshtary1()
-        Dim d As SqlDataAdapter, ds As DataSet
+        Dim da As SqlDataAdapter, ds As DataSet
         Dim id As Integer
 
         Dim pishdata As String
@@ -19,15 +19,15 @@ Partial Public Class Form_sabt_sanada
 
         End Try
         ' The date check runs before any insert, so a rejected date leaves no rows written.
-        d = New SqlDataAdapter
+        da = New SqlDataAdapter
         ds = New DataSet()
-        d.SelectCommand = New SqlCommand
-        d.SelectCommand.Connection = Form_voroda.con
+        da.SelectCommand = New SqlCommand
+        da.SelectCommand.Connection = Form_voroda.con
         ' This parameter is added only once. Every later query on this SelectCommand reuses it.
-        d.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
-        d.SelectCommand.CommandText = "SELECT max(date)  FROM  sanad1  where  salmali=@salmali"
-        d.SelectCommand.CommandType = CommandType.Text
-        d.Fill(ds, "sanad")
+        da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
+        da.SelectCommand.CommandText = "SELECT max(date)  FROM  sanad1  where  salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(ds, "sanad")
         pishdata = RTrim(Form_main.data1)
         ' Dates are compared as strings, so this only orders correctly when both values have the
         ' same fixed-width, zero-padded layout. If the year has no vouchers yet, max returns NULL,
@@ -37,10 +37,10 @@ Partial Public Class Form_sabt_sanada
             Exit Sub
         End If
 
-        d.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali"
+        da.SelectCommand.CommandText = "SELECT max(code_s) FROM  sanad1  where salmali=@salmali"
 
-        d.SelectCommand.CommandType = CommandType.Text
-        d.Fill(ds, "sanad11")
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(ds, "sanad11")
         ' An aggregate query always returns one row. When the year has no vouchers, NULL becomes
         ' an empty string, Val turns it into 0, and the new voucher number is 1.
         If ds.Tables("sanad11").Rows.Count > 0 Then
@@ -50,7 +50,7 @@ Partial Public Class Form_sabt_sanada
         End If
         Dim tr As SqlTransaction = Form_voroda.con.BeginTransaction()
         Try
-        d.SelectCommand.Transaction = tr
+        da.SelectCommand.Transaction = tr
         Dim sql5 As SqlCommand
         sql5 = New SqlCommand
         sql5.Connection = Form_voroda.con
@@ -69,14 +69,14 @@ Partial Public Class Form_sabt_sanada
         sql5.Parameters.AddWithValue("@sabt_gati", False)
         sql5.ExecuteNonQuery()
 
-        d.SelectCommand.CommandText = "SELECT max(r) FROM  chek_bargashty  where   salmali=@salmali"
+        da.SelectCommand.CommandText = "SELECT max(r) FROM  chek_bargashty  where   salmali=@salmali"
 
-        d.SelectCommand.CommandType = CommandType.Text
-        d.Fill(ds, "chek_vosoly_moshtary1")
-        d.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where r=" & 2 & "  and   salmali=@salmali"
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(ds, "chek_vosoly_moshtary1")
+        da.SelectCommand.CommandText = "SELECT code2 FROM  pish_farz  where r=" & 2 & "  and   salmali=@salmali"
 
-        d.SelectCommand.CommandType = CommandType.Text
-        d.Fill(ds, "pish_farz1")
+        da.SelectCommand.CommandType = CommandType.Text
+        da.Fill(ds, "pish_farz1")
         Dim i As Integer = 0
         Dim j As Integer = 0
         ' The debit and credit loops walk the same checked rows. Each returned cheque therefore
