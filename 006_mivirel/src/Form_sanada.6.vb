@@ -338,19 +338,19 @@ Partial Public Class Form_sanada
                 End If
 
                 If Not CheckBox2.Checked And copy > 0 And Not copy_sanad = "" Then
-                    Dim cc As New SqlDataAdapter
+                    Dim da As New SqlDataAdapter
                     Dim dss As New DataSet
 
-                    cc.SelectCommand = New SqlCommand
-                    cc.SelectCommand.Connection = Form_voroda.con
+                    da.SelectCommand = New SqlCommand
+                    da.SelectCommand.Connection = Form_voroda.con
                     ' The copied line is read from the voucher held in copy_sanad, not from the voucher
                     ' that is open now.
-                    cc.SelectCommand.CommandText = "SELECT * FROM  sanad2 where code_s=@code_s and salmali=@salmali and r=@r"
-                    cc.SelectCommand.Parameters.AddWithValue("@code_s", copy_sanad)
-                    cc.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
-                    cc.SelectCommand.Parameters.AddWithValue("@r", CStr(copy))
-                    cc.SelectCommand.CommandType = CommandType.Text
-                    cc.Fill(dss, "sanad755")
+                    da.SelectCommand.CommandText = "SELECT * FROM  sanad2 where code_s=@code_s and salmali=@salmali and r=@r"
+                    da.SelectCommand.Parameters.AddWithValue("@code_s", copy_sanad)
+                    da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
+                    da.SelectCommand.Parameters.AddWithValue("@r", CStr(copy))
+                    da.SelectCommand.CommandType = CommandType.Text
+                    da.Fill(dss, "sanad755")
 
                     Dim last_r2 As Integer = Me.DataGridView1.Rows.Count
                     Dim shoro As Integer = Me.DataGridView1.CurrentRow.Cells(0).Value
