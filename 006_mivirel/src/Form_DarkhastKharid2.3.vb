@@ -76,7 +76,7 @@ Partial Public Class Form_DarkhastKharid2
                 t6.Focus()
                 Exit Sub
             End If
-            Dim e As New DataTable
+            Dim satrha_nages As New DataTable
             Dim q1 As String
             q1 = " select * from  Darkhastkharid2 where  code_g=" & Val(t1.Text) & " and  " & _
                    "  (  code_k=0 or code_k is null or tadad=0 or tadad is null  )  and salmali='" & codesalmali & "'"
@@ -84,12 +84,12 @@ Partial Public Class Form_DarkhastKharid2
             ' Looks for rows of this request in the current fiscal year with no item code or a
             ' zero or empty quantity. If any exist, the confirmation warns that they will be
             ' deleted.
-            e = objDbfunctions.FunQry(q1, ClsFunction.DataType.DataTable)
-            If e.Rows.Count > 0 Then
-                Dim k As DataTable
-                k = FillTable(" select * from  Darkhastkharid2 where  code_g=@p0 and  " & _
+            satrha_nages = objDbfunctions.FunQry(q1, ClsFunction.DataType.DataTable)
+            If satrha_nages.Rows.Count > 0 Then
+                Dim satrha_kamel As DataTable
+                satrha_kamel = FillTable(" select * from  Darkhastkharid2 where  code_g=@p0 and  " & _
                    "  code_k<>0 and tadad<>0  and salmali=@p1", Val(t1.Text), If(codesalmali, ""))
-                If k.Rows.Count = 0 Then
+                If satrha_kamel.Rows.Count = 0 Then
                     Pmsgbox.ShowMessage(1, "لطفا اطلاعات را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                     Exit Sub
                 End If
