@@ -185,12 +185,12 @@ Partial Public Class Form_DarkhastKharid2
         ' and cannot be returned.
         If Trim(TextBox10.Text) <> "" And Trim(TextBox10.Text) <> "-1" Then
 
-            Dim w As New DataTable
+            Dim gabzha As New DataTable
             ' A request referenced by a g_anbar2 row (through code_gKh and salmaliKh) cannot be
             ' returned. The first referencing code_g is shown.
-            w = objDbfunctions.FunQry("select code_g from g_anbar2 where  code_gKh=" & Val(t1.Text) & " and salmaliKh='" & codesalmali & "' ", ClsFunction.DataType.DataTable)
-            If w.Rows.Count > 0 Then
-                Pmsgbox.ShowMessage(1, "درخواست فوق در قبض انبار" & Val(w.Rows(0).Item(0).ToString) & "استفاده شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
+            gabzha = objDbfunctions.FunQry("select code_g from g_anbar2 where  code_gKh=" & Val(t1.Text) & " and salmaliKh='" & codesalmali & "' ", ClsFunction.DataType.DataTable)
+            If gabzha.Rows.Count > 0 Then
+                Pmsgbox.ShowMessage(1, "درخواست فوق در قبض انبار" & Val(gabzha.Rows(0).Item(0).ToString) & "استفاده شده است", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
 
