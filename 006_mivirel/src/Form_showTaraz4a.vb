@@ -259,8 +259,8 @@ Trim(Form_taraza.TextBox63.Text) <> "" Then
     ''' code range and st7 to st10 the HAVING filters.
     ''' </summary>
     Private Sub set_db_4_kol()
-        Dim g As String = Trim(Form_taraza.ComboBox32.Text)
-        Select Case g
+        Dim vazeat_sanad As String = Trim(Form_taraza.ComboBox32.Text)
+        Select Case vazeat_sanad
             Case Is = "اسناد موقت"
                 s = "and sabt='True' and sabt_gati='false'"
             Case Is = "اسناد پيش نويس"
