@@ -109,58 +109,58 @@ Partial Public Class Form_search_sanad_kol_a
     Private Sub ComboBox6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.TextChanged
         Dim dat As DataTable = objDbfunctions.FunQry("SELECT shoro FROM sal_mali where code='" & codesalmali & "' ", ClsFunction.DataType.DataTable)
         Dim sh As String = Trim(dat.Rows(0)(0).ToString)
-        Dim s As String = Trim(ComboBox6.Text)
+        Dim mah As String = Trim(ComboBox6.Text)
         ' The year is the first four characters of the fiscal year's start. Months 1–6 end on day
         ' 31, 7–11 on 30 and 12 on 29, following the Solar Hijri month lengths. Checking
         ' RadioButton3 first clears the number boxes. Its handler skips loading the min and max
         ' dates while ComboBox6 is visible, so the month range is not overwritten.
-        If s = "1" Then
+        If mah = "1" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/01/01"
             ' TextBox20 is set after TextBox23 because TextBox23's TextChanged copies its value
             ' into TextBox20. Reversing the order would leave both boxes at the start date.
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/01/31"
-        ElseIf s = "2" Then
+        ElseIf mah = "2" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/02/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/02/31"
-        ElseIf s = "3" Then
+        ElseIf mah = "3" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/03/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/03/31"
-        ElseIf s = "4" Then
+        ElseIf mah = "4" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/04/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/04/31"
-        ElseIf s = "5" Then
+        ElseIf mah = "5" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/05/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/05/31"
-        ElseIf s = "6" Then
+        ElseIf mah = "6" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/06/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/06/31"
-        ElseIf s = "7" Then
+        ElseIf mah = "7" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/07/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/07/30"
-        ElseIf s = "8" Then
+        ElseIf mah = "8" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/08/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/08/30"
-        ElseIf s = "9" Then
+        ElseIf mah = "9" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/09/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/09/30"
-        ElseIf s = "10" Then
+        ElseIf mah = "10" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/10/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/10/30"
-        ElseIf s = "11" Then
+        ElseIf mah = "11" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/11/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/11/30"
-        ElseIf s = "12" Then
+        ElseIf mah = "12" Then
             RadioButton3.Checked = True
             TextBox23.Text = RTrim(Mid(sh, 1, 4)) & "/12/01"
             TextBox20.Text = RTrim(Mid(sh, 1, 4)) & "/12/29"
