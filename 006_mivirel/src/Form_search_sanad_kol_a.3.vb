@@ -387,20 +387,20 @@ Partial Public Class Form_search_sanad_kol_a
         Call rep_set.seting(Rprt, "", "", "", "")
         ' Amounts of 16 or more characters produce no report, which matches Adad's 15-digit limit.
         If Len(Trim(TextBox5.Text)) < 16 Then
-            Dim s As String
+            Dim mab As String
             If Len(Trim(TextBox5.Text)) > 3 Then
-                ' Me.s is the public field, because the local s above shadows it. When its last
+                ' Me.s is the public field s, not the local mab above. When its last
                 ' three digits spell as nothing (all zero), no " و " part is appended.
                 If Trim(Three(Mid(Trim(Me.s), Len(Trim(Me.s)) - 2, 3))) = "" Then
                     ' Adad does not spell the lowest three digits, so they are zeroed here and
                     ' spelled by Three. Example: sa = "1234500" gives Adad("1234000") = "يك ميليون
                     ' و دويست و سي و چهار هزار", followed by " و پانصد ریال".
-                    s = Adad(Mid(Trim(sa), 1, Len(Trim(sa)) - 3) & "000") & " ریال"
+                    mab = Adad(Mid(Trim(sa), 1, Len(Trim(sa)) - 3) & "000") & " ریال"
                 Else
-                    s = Adad(Mid(Trim(sa), 1, Len(Trim(sa)) - 3) & "000") & " و " & Three(Mid(Trim(sa), Len(Trim(sa)) - 2, 3)) & " ریال"
+                    mab = Adad(Mid(Trim(sa), 1, Len(Trim(sa)) - 3) & "000") & " و " & Three(Mid(Trim(sa), Len(Trim(sa)) - 2, 3)) & " ریال"
                 End If
             Else
-                s = Three(Trim(sa)) & " ریال"
+                mab = Three(Trim(sa)) & " ریال"
             End If
 
             Dim cmd As SqlCommand
@@ -410,7 +410,7 @@ Partial Public Class Form_search_sanad_kol_a
             ' There is no WHERE clause, so every row of mab receives this text.
             cmd.CommandText = " update mab set mab=@mab "
             cmd.CommandType = CommandType.Text
-            cmd.Parameters.AddWithValue("@mab", s)
+            cmd.Parameters.AddWithValue("@mab", mab)
             cmd.ExecuteNonQuery()
             ' codesalmali and t are inserted without quotes, so both must hold numeric text for
             ' the formula to parse.
