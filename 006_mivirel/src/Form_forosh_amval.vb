@@ -500,24 +500,24 @@ Public Class Form_forosh_amval
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(ds, "kala")
         Dim i As Integer
-        Dim b, c As Integer
-        b = 0
-        c = 0
-        Dim k As Integer
+        Dim found, tedad As Integer
+        found = 0
+        tedad = 0
+        Dim satr As Integer
         For i = 0 To ds.Tables("kala").Rows.Count - 1
             If Trim(Trim(ds.Tables("kala").Rows(i)(0).ToString) & Trim(ds.Tables("kala").Rows(i)(1).ToString)) = Trim(t2.Text) Then
-                b = 1
-                k = i
-                c = c + 1
+                found = 1
+                satr = i
+                tedad = tedad + 1
             End If
         Next
-        If b = 0 Then
+        If found = 0 Then
             c_g_k = 0
             c_m_k = 0
-        ElseIf c = 1 Then
-            c_g_k = Val(ds.Tables("kala").Rows(k)(0).ToString)
-            c_m_k = Val(ds.Tables("kala").Rows(k)(1).ToString)
-        ElseIf c > 0 Then
+        ElseIf tedad = 1 Then
+            c_g_k = Val(ds.Tables("kala").Rows(satr)(0).ToString)
+            c_m_k = Val(ds.Tables("kala").Rows(satr)(1).ToString)
+        ElseIf tedad > 0 Then
         End If
         ds = Nothing
     End Sub
