@@ -44,21 +44,21 @@ Public Class Form_filter_MojodiavaldoreAmval
         AdapterKala.SelectCommand.CommandType = CommandType.Text
         AdapterKala.Fill(DsKala, "kala")
         suc = 0
-        Dim c As Integer = 0
-        Dim k As Integer
+        Dim tedad As Integer = 0
+        Dim satr As Integer
         For i = 0 To DsKala.Tables("kala").Rows.Count - 1
             ' An item matches when its trimmed first column plus its trimmed second column equals
             ' the typed code; if several rows match, the last one's name is shown.
             If Trim(Trim(DsKala.Tables("kala").Rows(i).Item(0).ToString) & Trim(DsKala.Tables("kala").Rows(i).Item(1).ToString)) = Trim(t1.Text) Then
                 suc = 1
-                k = i
-                c = c + 1
+                satr = i
+                tedad = tedad + 1
             End If
         Next
         If suc = 0 Then
             t2.Text = ""
         Else
-            t2.Text = Trim(DsKala.Tables("kala").Rows(k).Item(2).ToString)
+            t2.Text = Trim(DsKala.Tables("kala").Rows(satr).Item(2).ToString)
         End If
         DsKala = Nothing
     End Sub
