@@ -48,33 +48,33 @@ Public Class Form_moro_anbarAmval1
         End Try
         Dim dt1 As New DataTable
 
-        Dim s As String = ""
+        Dim qury As String = ""
         If TabControl1.SelectedTabIndex = 0 Then
 
-            s = s & " SELECT        DarkastAnbar2.code_k, kala.name2, DarkastAnbar2.code_g, DarkastAnbar1.date, DarkastAnbar2.tadad, havale_a2.code_h, havale_a1.date AS dateh, havale_a2.tadad AS tadadh, "
+            qury = qury & " SELECT        DarkastAnbar2.code_k, kala.name2, DarkastAnbar2.code_g, DarkastAnbar1.date, DarkastAnbar2.tadad, havale_a2.code_h, havale_a1.date AS dateh, havale_a2.tadad AS tadadh, "
             ' Mande is the requested quantity minus the issued quantity, with missing values
             ' counted as 0. A request line with no issue shows its full quantity: tadad 10 and no
             ' havale_a2 row gives 10. Each matching issue row makes its own result row, so issues
             ' of 3 and 4 against 10 show Mande 7 and 6, not 3.
-            s = s & "     isnull( DarkastAnbar2.tadad,0)-isnull(havale_a2.tadad,0) as Mande,  havale_a2.code_a, anbar.name, DarkastAnbar1.ShAndikator, DarkastAnbar1.DateAndikator, hasab_moein.code_h AS CodeD, hasab_moein.name2 AS NameD, hasab_moein_1.code_h AS CodeM, "
-            s = s & "      hasab_moein_1.name2 AS NmaeM"
-            s = s & " FROM            hasab_moein AS hasab_moein_1 RIGHT OUTER JOIN"
-            s = s & "     kala INNER JOIN"
-            s = s & "    DarkastAnbar1 INNER JOIN"
-            s = s & "   DarkastAnbar2 ON DarkastAnbar1.salmali = DarkastAnbar2.salmali AND DarkastAnbar1.code_a = DarkastAnbar2.code_a AND DarkastAnbar1.code_g = DarkastAnbar2.code_g ON "
-            s = s & "     kala.salmali = DarkastAnbar2.salmali AND kala.code1 = DarkastAnbar2.code_g_k AND kala.code2 = DarkastAnbar2.code_m_k ON hasab_moein_1.code2 = DarkastAnbar1.Code2M AND "
-            s = s & "     hasab_moein_1.code1 = DarkastAnbar1.Code1M AND hasab_moein_1.salmali = DarkastAnbar1.salmali LEFT OUTER JOIN"
-            s = s & "    hasab_moein ON DarkastAnbar1.Code2D = hasab_moein.code2 AND DarkastAnbar1.Code1D = hasab_moein.code1 AND DarkastAnbar1.salmali = hasab_moein.salmali LEFT OUTER JOIN"
-            s = s & "   havale_a1 RIGHT OUTER JOIN"
-            s = s & "  anbar RIGHT OUTER JOIN"
-            s = s & "     havale_a2 ON anbar.salmali = havale_a2.salmali AND anbar.code = havale_a2.code_a ON havale_a1.code_a = havale_a2.code_a AND havale_a1.salmali = havale_a2.salmali AND "
-            s = s & "    havale_a1.code_h = havale_a2.code_h ON DarkastAnbar2.code_m_k = havale_a2.code_m_k AND DarkastAnbar2.code_g_k = havale_a2.code_k_k AND "
-            s = s & "      DarkastAnbar2.salmali = havale_a2.salmaliKh AND DarkastAnbar2.code_g = havale_a2.code_gKh AND DarkastAnbar2.r = havale_a2.rKh "
+            qury = qury & "     isnull( DarkastAnbar2.tadad,0)-isnull(havale_a2.tadad,0) as Mande,  havale_a2.code_a, anbar.name, DarkastAnbar1.ShAndikator, DarkastAnbar1.DateAndikator, hasab_moein.code_h AS CodeD, hasab_moein.name2 AS NameD, hasab_moein_1.code_h AS CodeM, "
+            qury = qury & "      hasab_moein_1.name2 AS NmaeM"
+            qury = qury & " FROM            hasab_moein AS hasab_moein_1 RIGHT OUTER JOIN"
+            qury = qury & "     kala INNER JOIN"
+            qury = qury & "    DarkastAnbar1 INNER JOIN"
+            qury = qury & "   DarkastAnbar2 ON DarkastAnbar1.salmali = DarkastAnbar2.salmali AND DarkastAnbar1.code_a = DarkastAnbar2.code_a AND DarkastAnbar1.code_g = DarkastAnbar2.code_g ON "
+            qury = qury & "     kala.salmali = DarkastAnbar2.salmali AND kala.code1 = DarkastAnbar2.code_g_k AND kala.code2 = DarkastAnbar2.code_m_k ON hasab_moein_1.code2 = DarkastAnbar1.Code2M AND "
+            qury = qury & "     hasab_moein_1.code1 = DarkastAnbar1.Code1M AND hasab_moein_1.salmali = DarkastAnbar1.salmali LEFT OUTER JOIN"
+            qury = qury & "    hasab_moein ON DarkastAnbar1.Code2D = hasab_moein.code2 AND DarkastAnbar1.Code1D = hasab_moein.code1 AND DarkastAnbar1.salmali = hasab_moein.salmali LEFT OUTER JOIN"
+            qury = qury & "   havale_a1 RIGHT OUTER JOIN"
+            qury = qury & "  anbar RIGHT OUTER JOIN"
+            qury = qury & "     havale_a2 ON anbar.salmali = havale_a2.salmali AND anbar.code = havale_a2.code_a ON havale_a1.code_a = havale_a2.code_a AND havale_a1.salmali = havale_a2.salmali AND "
+            qury = qury & "    havale_a1.code_h = havale_a2.code_h ON DarkastAnbar2.code_m_k = havale_a2.code_m_k AND DarkastAnbar2.code_g_k = havale_a2.code_k_k AND "
+            qury = qury & "      DarkastAnbar2.salmali = havale_a2.salmaliKh AND DarkastAnbar2.code_g = havale_a2.code_gKh AND DarkastAnbar2.r = havale_a2.rKh "
 
             ' Limits rows to the current fiscal year. Single quotes are doubled so the value stays
             ' inside the SQL literal. Ordering by code_g and then r keeps the lines of one request
             ' together.
-            s = s & " where   DarkastAnbar2.salmali ='" & Replace(modPublic.codesalmali, "'", "''") & "' order by  DarkastAnbar2.code_g,DarkastAnbar2.r "
+            qury = qury & " where   DarkastAnbar2.salmali ='" & Replace(modPublic.codesalmali, "'", "''") & "' order by  DarkastAnbar2.code_g,DarkastAnbar2.r "
 
 
 
@@ -86,35 +86,35 @@ Public Class Form_moro_anbarAmval1
             ' For purchase requests, tadadg is the quantity received against the line. Mandeg is
             ' the requested quantity minus that received quantity, with missing values counted as
             ' 0.
-            s = s & " SELECT        Darkhastkharid2.code_k, kala.name2, Darkhastkharid2.code_g, Darkhastkharid1.date, Darkhastkharid2.tadad, havale_a2.code_h, havale_a1.date AS dateh, havale_a2.tadad AS tadadh, "
-            s = s & "      ISNULL(Darkhastkharid2.tadad, 0) - ISNULL(havale_a2.tadad, 0) AS Mande, havale_a2.code_a, anbar.name, Darkhastkharid1.ShAndikator, Darkhastkharid1.DateAndikator, "
-            s = s & "      hasab_moein.code_h AS CodeD, hasab_moein.name2 AS NameD, hasab_moein_1.code_h AS CodeM, hasab_moein_1.name2 AS NmaeM, g_anbar2.code_g AS Expr1, g_anbar1.date AS Expr2, "
-            s = s & "       g_anbar2.tadad AS tadadg, ISNULL(Darkhastkharid2.tadad, 0) - ISNULL(g_anbar2.tadad, 0) AS Mandeg"
-            s = s & " FROM            hasab_moein RIGHT OUTER JOIN"
-            s = s & "     anbar RIGHT OUTER JOIN"
-            s = s & "     g_anbar1 ON anbar.salmali = g_anbar1.salmali AND anbar.code = g_anbar1.code_a RIGHT OUTER JOIN"
-            s = s & "    havale_a2 RIGHT OUTER JOIN"
-            s = s & "     g_anbar2 ON havale_a2.code_m_k = g_anbar2.code_m_k AND havale_a2.code_k_k = g_anbar2.code_g_k AND havale_a2.sh_amval = g_anbar2.sh_amval AND "
-            s = s & "    havale_a2.sh_gabz = g_anbar2.code_g AND havale_a2.code_a = g_anbar2.code_a AND havale_a2.salmali = g_anbar2.salmali LEFT OUTER JOIN"
-            s = s & "     havale_a1 ON havale_a2.code_a = havale_a1.code_a AND havale_a2.salmali = havale_a1.salmali AND havale_a2.code_h = havale_a1.code_h ON "
-            s = s & "      g_anbar1.salmali = g_anbar2.salmali AND g_anbar1.code_a = g_anbar2.code_a AND g_anbar1.code_g = g_anbar2.code_g RIGHT OUTER JOIN"
-            s = s & "     kala INNER JOIN"
-            s = s & "     Darkhastkharid1 INNER JOIN"
-            s = s & "       Darkhastkharid2 ON Darkhastkharid1.salmali = Darkhastkharid2.salmali AND Darkhastkharid1.code_g = Darkhastkharid2.code_g ON kala.salmali = Darkhastkharid2.salmali AND "
-            s = s & "      kala.code1 = Darkhastkharid2.code_g_k AND kala.code2 = Darkhastkharid2.code_m_k ON g_anbar2.salmaliKh = Darkhastkharid2.salmali AND "
-            s = s & "      g_anbar2.code_gKh = Darkhastkharid2.code_g AND g_anbar2.rKh = Darkhastkharid2.r LEFT OUTER JOIN"
-            s = s & "       hasab_moein AS hasab_moein_1 ON Darkhastkharid1.Code2M = hasab_moein_1.code2 AND Darkhastkharid1.Code1M = hasab_moein_1.code1 AND Darkhastkharid1.salmali = hasab_moein_1.salmali ON "
-            s = s & "       hasab_moein.code2 = Darkhastkharid1.Code2D AND hasab_moein.code1 = Darkhastkharid1.Code1D AND hasab_moein.salmali = Darkhastkharid1.salmali "
+            qury = qury & " SELECT        Darkhastkharid2.code_k, kala.name2, Darkhastkharid2.code_g, Darkhastkharid1.date, Darkhastkharid2.tadad, havale_a2.code_h, havale_a1.date AS dateh, havale_a2.tadad AS tadadh, "
+            qury = qury & "      ISNULL(Darkhastkharid2.tadad, 0) - ISNULL(havale_a2.tadad, 0) AS Mande, havale_a2.code_a, anbar.name, Darkhastkharid1.ShAndikator, Darkhastkharid1.DateAndikator, "
+            qury = qury & "      hasab_moein.code_h AS CodeD, hasab_moein.name2 AS NameD, hasab_moein_1.code_h AS CodeM, hasab_moein_1.name2 AS NmaeM, g_anbar2.code_g AS Expr1, g_anbar1.date AS Expr2, "
+            qury = qury & "       g_anbar2.tadad AS tadadg, ISNULL(Darkhastkharid2.tadad, 0) - ISNULL(g_anbar2.tadad, 0) AS Mandeg"
+            qury = qury & " FROM            hasab_moein RIGHT OUTER JOIN"
+            qury = qury & "     anbar RIGHT OUTER JOIN"
+            qury = qury & "     g_anbar1 ON anbar.salmali = g_anbar1.salmali AND anbar.code = g_anbar1.code_a RIGHT OUTER JOIN"
+            qury = qury & "    havale_a2 RIGHT OUTER JOIN"
+            qury = qury & "     g_anbar2 ON havale_a2.code_m_k = g_anbar2.code_m_k AND havale_a2.code_k_k = g_anbar2.code_g_k AND havale_a2.sh_amval = g_anbar2.sh_amval AND "
+            qury = qury & "    havale_a2.sh_gabz = g_anbar2.code_g AND havale_a2.code_a = g_anbar2.code_a AND havale_a2.salmali = g_anbar2.salmali LEFT OUTER JOIN"
+            qury = qury & "     havale_a1 ON havale_a2.code_a = havale_a1.code_a AND havale_a2.salmali = havale_a1.salmali AND havale_a2.code_h = havale_a1.code_h ON "
+            qury = qury & "      g_anbar1.salmali = g_anbar2.salmali AND g_anbar1.code_a = g_anbar2.code_a AND g_anbar1.code_g = g_anbar2.code_g RIGHT OUTER JOIN"
+            qury = qury & "     kala INNER JOIN"
+            qury = qury & "     Darkhastkharid1 INNER JOIN"
+            qury = qury & "       Darkhastkharid2 ON Darkhastkharid1.salmali = Darkhastkharid2.salmali AND Darkhastkharid1.code_g = Darkhastkharid2.code_g ON kala.salmali = Darkhastkharid2.salmali AND "
+            qury = qury & "      kala.code1 = Darkhastkharid2.code_g_k AND kala.code2 = Darkhastkharid2.code_m_k ON g_anbar2.salmaliKh = Darkhastkharid2.salmali AND "
+            qury = qury & "      g_anbar2.code_gKh = Darkhastkharid2.code_g AND g_anbar2.rKh = Darkhastkharid2.r LEFT OUTER JOIN"
+            qury = qury & "       hasab_moein AS hasab_moein_1 ON Darkhastkharid1.Code2M = hasab_moein_1.code2 AND Darkhastkharid1.Code1M = hasab_moein_1.code1 AND Darkhastkharid1.salmali = hasab_moein_1.salmali ON "
+            qury = qury & "       hasab_moein.code2 = Darkhastkharid1.Code2D AND hasab_moein.code1 = Darkhastkharid1.Code1D AND hasab_moein.salmali = Darkhastkharid1.salmali "
 
 
             ' Same fiscal-year filter and ordering as the first tab, applied to purchase-request
             ' lines.
-            s = s & " where   Darkhastkharid2.salmali ='" & Replace(modPublic.codesalmali, "'", "''") & "' order by  Darkhastkharid2.code_g,Darkhastkharid2.r  "
+            qury = qury & " where   Darkhastkharid2.salmali ='" & Replace(modPublic.codesalmali, "'", "''") & "' order by  Darkhastkharid2.code_g,Darkhastkharid2.r  "
 
 
         End If
 
-        dt1 = objDbfunctions.FunQry(s, ClsFunction.DataType.DataTable)
+        dt1 = objDbfunctions.FunQry(qury, ClsFunction.DataType.DataTable)
 
 
         ' Set before binding so the report rows cannot be edited in the grid.
