@@ -368,9 +368,9 @@ Public Class Form_forosh_amval
 
     Private Sub t1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles t1.TextChanged
         Dim dt As DataTable = New DataTable
-        Dim s As String
-        s = " and  code_m_k not in ( select  code_m_k from forosh_amval where   " & shartsalmalideh & "   code_f<>'" & Val(t8.Text) & "' and  sh_amval_vahedha.code_m_k=code_m_k and  sh_amval_vahedha.code_g_k=code_g_k and sh_amval_vahedha.sh_amval=sh_amval)  "
-        dt = objDbfunctions.FunQry("select code_k,name2 from sh_amval_vahedha where   " & shartsalmalideh & "   sh_amval=" & Val(t1.Text) & "  " & s, ClsFunction.DataType.DataTable)
+        Dim shart As String
+        shart = " and  code_m_k not in ( select  code_m_k from forosh_amval where   " & shartsalmalideh & "   code_f<>'" & Val(t8.Text) & "' and  sh_amval_vahedha.code_m_k=code_m_k and  sh_amval_vahedha.code_g_k=code_g_k and sh_amval_vahedha.sh_amval=sh_amval)  "
+        dt = objDbfunctions.FunQry("select code_k,name2 from sh_amval_vahedha where   " & shartsalmalideh & "   sh_amval=" & Val(t1.Text) & "  " & shart, ClsFunction.DataType.DataTable)
         If dt.Rows.Count = 1 Then
             t2.Text = Val(dt.Rows(0)(0).ToString)
             t3.Text = Trim(dt.Rows(0)(1).ToString)
