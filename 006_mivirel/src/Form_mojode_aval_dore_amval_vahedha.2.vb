@@ -247,7 +247,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
             Pmsgbox.ShowMessage(1, "فرم شماره " + TextBox1.Text & " ثبت نشده است", "پیغام ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
             Exit Sub
         Else
-            Dim V As String
+            Dim mab As String
             ' Amounts of 16 or more characters get an empty spelled text instead of words.
             If Len(Trim(TextBox4.Text)) < 16 Then
                 If Len(Trim(TextBox4.Text)) > 3 Then
@@ -255,21 +255,21 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
                     ' "000", " و " and the zero group are left out. Example: "1234567" gives
                     ' Adad("1234000") & " و " & Three("567") & " ریال".
                     If Trim(Three(Mid(Trim(TextBox4.Text), Len(Trim(TextBox4.Text)) - 2, 3))) = "" Then
-                        V = Adad(Mid(Trim(TextBox4.Text), 1, Len(Trim(TextBox4.Text)) - 3) & "000") & " ریال"
+                        mab = Adad(Mid(Trim(TextBox4.Text), 1, Len(Trim(TextBox4.Text)) - 3) & "000") & " ریال"
                     Else
-                        V = Adad(Mid(Trim(TextBox4.Text), 1, Len(Trim(TextBox4.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBox4.Text), Len(Trim(TextBox4.Text)) - 2, 3)) & " ریال"
+                        mab = Adad(Mid(Trim(TextBox4.Text), 1, Len(Trim(TextBox4.Text)) - 3) & "000") & " و " & Three(Mid(Trim(TextBox4.Text), Len(Trim(TextBox4.Text)) - 2, 3)) & " ریال"
                     End If
                 Else
                     ' For three digits or fewer, only Three is used. An amount of 0 yields just "
                     ' ریال".
-                    V = Three(Trim(Val(TextBox4.Text))) & " ریال"
+                    mab = Three(Trim(Val(TextBox4.Text))) & " ریال"
                 End If
                 Dim cmd As New SqlCommand
                 cmd.Connection = Form_voroda.con
                 ' Without a WHERE clause, this overwrites every row of mab.
                 cmd.CommandText = " update mab set mab=@mab "
                 cmd.CommandType = CommandType.Text
-                cmd.Parameters.AddWithValue("@mab", V)
+                cmd.Parameters.AddWithValue("@mab", mab)
                 cmd.ExecuteNonQuery()
             Else
                 Dim cmd As New SqlCommand
