@@ -286,8 +286,8 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
             If Not Form_filter_MojodiavaldoreAmvalVahed.t10.Text.Trim = "" Then
                 s1 = " and {mojode_aval_dore_amval_vahedha_show.code_m_t}=" & Form_filter_MojodiavaldoreAmvalVahed.t10.Text.Trim & "  "
             End If
-            CType(rep, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetParameterValue("TadadAshar", TadadAshar)
-            CType(rep, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetParameterValue("TadadMablagVahed", TadadMablagVahed)
+            rep.SetParameterValue("TadadAshar", TadadAshar)
+            rep.SetParameterValue("TadadMablagVahed", TadadMablagVahed)
             s11 = ""
             Dim dt As New DataTable
             ' Adds an OR of every fiscal year that shares the current code_dy. With no match, no
@@ -306,7 +306,7 @@ Partial Public Class Form_mojode_aval_dore_amval_vahedha
             End If
             ' Without a form code, no selection formula is set, and s1 and s11 are not applied.
             If Not TextBox1.Text = "" Then
-                CType(rep, CrystalDecisions.CrystalReports.Engine.ReportDocument).RecordSelectionFormula = "{mojode_aval_dore_amval_vahedha_show.code}=" & TextBox1.Text & s1 & s11
+                rep.RecordSelectionFormula = "{mojode_aval_dore_amval_vahedha_show.code}=" & TextBox1.Text & s1 & s11
             End If
             Form_gozaresh.CrystalReportViewer1.ReportSource = rep
             Form_gozaresh.ShowDialog()
