@@ -89,8 +89,8 @@ Partial Public Class Form_sabt_sanada
                 ' code_hasab joins the account and sub-account codes, e.g. "101" and "02" give
                 ' "10102". code and code2 keep the two parts separately.
                 com31.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox11.Text) & Trim(Form_daryaft_a.TextBox8.Text)))
-                com31.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox11.Text)))
-                com31.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox8.Text)))
+                com31.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox11.Text))
+                com31.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox8.Text))
                 com31.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                 ' Thousands separators are stripped, so "1,250,000" is stored as "1250000".
                 com31.Parameters.AddWithValue("@mablag_bad", Trim(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
@@ -133,8 +133,8 @@ Partial Public Class Form_sabt_sanada
             com4.Parameters.AddWithValue("@code_s", code_s)
             com4.Parameters.AddWithValue("@r", 3)
             com4.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-            com4.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-            com4.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+            com4.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+            com4.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
             com4.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
             com4.Parameters.AddWithValue("@mablag_bad", 0)
             ' In this layout the credit is taken from TextBox4 alone. The voucher balances only if
@@ -153,8 +153,8 @@ Partial Public Class Form_sabt_sanada
                 com31.Parameters.AddWithValue("@code_s", code_s)
                 com31.Parameters.AddWithValue("@r", 1)
                 com31.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox11.Text) & Trim(Form_daryaft_a.TextBox8.Text)))
-                com31.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox11.Text)))
-                com31.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox8.Text)))
+                com31.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox11.Text))
+                com31.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox8.Text))
                 com31.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                 com31.Parameters.AddWithValue("@mablag_bad", Trim(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
                 com31.Parameters.AddWithValue("@mablag_bas", 0)
@@ -206,8 +206,8 @@ Partial Public Class Form_sabt_sanada
                 ' stays 0 and this takes r 3.
                 com4.Parameters.AddWithValue("@r", 3 + (i4))
                 com4.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-                com4.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-                com4.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+                com4.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+                com4.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
                 com4.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                 com4.Parameters.AddWithValue("@mablag_bad", 0)
                 com4.Parameters.AddWithValue("@mablag_bas", Trim(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
@@ -233,8 +233,8 @@ Partial Public Class Form_sabt_sanada
                     ' r 6 and 7, after the cash credit at r 5.
                     com5.Parameters.AddWithValue("@r", 4 + (i4) + (i3))
                     com5.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-                    com5.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-                    com5.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+                    com5.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+                    com5.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
                     com5.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                     com5.Parameters.AddWithValue("@mablag_bad", 0)
                     com5.Parameters.AddWithValue("@mablag_bas", Trim(ds11.Tables("daryaft2").Rows(i3).Item(0).ToString))
