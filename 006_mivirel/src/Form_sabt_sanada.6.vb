@@ -96,8 +96,8 @@ Partial Public Class Form_sabt_sanada
                         ' The full account code is the two form fields joined together. code and
                         ' code2 keep the two parts separately.
                         cmd1.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox11.Text) & Trim(Form_daryaft_a.TextBox8.Text)))
-                        cmd1.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox11.Text)))
-                        cmd1.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox8.Text)))
+                        cmd1.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox11.Text))
+                        cmd1.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox8.Text))
                         cmd1.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
 
                         ' In this branch the amount goes in as text with only the commas removed,
@@ -155,8 +155,8 @@ Partial Public Class Form_sabt_sanada
                     cmd2.Parameters.AddWithValue("@code_s", Trim(DataGridView2.CurrentRow.Cells(0).Value.ToString))
                     cmd2.Parameters.AddWithValue("@r", Val(dsa.Tables("sanad2").Rows(0).Item(0).ToString) + 3)
                     cmd2.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-                    cmd2.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-                    cmd2.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+                    cmd2.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+                    cmd2.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
                     cmd2.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                     cmd2.Parameters.AddWithValue("@mablag_bad", 0)
 
@@ -181,8 +181,8 @@ Partial Public Class Form_sabt_sanada
                         cmd1.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
                         cmd1.Parameters.AddWithValue("@r", Val(dsa.Tables("sanad2").Rows(0).Item(0).ToString) + 1)
                         cmd1.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox11.Text) & Trim(Form_daryaft_a.TextBox8.Text)))
-                        cmd1.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox11.Text)))
-                        cmd1.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox8.Text)))
+                        cmd1.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox11.Text))
+                        cmd1.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox8.Text))
                         cmd1.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
 
                         cmd1.Parameters.AddWithValue("@mablag_bad", Val(Replace(Form_daryaft_a.TextBox12.Text, ",", "")))
@@ -241,8 +241,8 @@ Partial Public Class Form_sabt_sanada
                         ' stays unused.
                         cmd2.Parameters.AddWithValue("@r", Val(dsa.Tables("sanad2").Rows(0).Item(0).ToString) + 3 + i)
                         cmd2.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-                        cmd2.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-                        cmd2.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+                        cmd2.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+                        cmd2.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
 
                         cmd2.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
 
@@ -267,8 +267,8 @@ Partial Public Class Form_sabt_sanada
                             cmd.Parameters.AddWithValue("@code_s", Val(DataGridView2.CurrentRow.Cells(0).Value.ToString))
                             cmd.Parameters.AddWithValue("@r", Val(dsa.Tables("sanad2").Rows(0).Item(0).ToString) + 4 + i + d)
                             cmd.Parameters.AddWithValue("@code_hasab", Trim(Trim(Form_daryaft_a.TextBox9.Text) & Trim(Form_daryaft_a.TextBox7.Text)))
-                            cmd.Parameters.AddWithValue("@code", Trim(Trim(Form_daryaft_a.TextBox9.Text)))
-                            cmd.Parameters.AddWithValue("@code2", Trim(Trim(Form_daryaft_a.TextBox7.Text)))
+                            cmd.Parameters.AddWithValue("@code", Trim(Form_daryaft_a.TextBox9.Text))
+                            cmd.Parameters.AddWithValue("@code2", Trim(Form_daryaft_a.TextBox7.Text))
                             cmd.Parameters.AddWithValue("@sharh_artical", Form_daryaft_a.TextBox13.Text)
                             cmd.Parameters.AddWithValue("@mablag_bad", 0)
                             cmd.Parameters.AddWithValue("@mablag_bas", Val(dsa.Tables("daryaft2").Rows(d).Item(0).ToString))
