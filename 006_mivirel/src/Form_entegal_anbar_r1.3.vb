@@ -400,7 +400,7 @@ Partial Public Class Form_entegal_anbar_r1
 
                 My.Forms.Form_kardaks_kalaa1.c_g_k = CInt(Val(DataGridView1.CurrentRow.Cells(7).Value.ToString))
                 My.Forms.Form_kardaks_kalaa1.c_m_k = CInt(Val(DataGridView1.CurrentRow.Cells(8).Value.ToString))
-                My.Forms.Form_kardaks_kalaa1.TextBox13.Text = Trim(Trim(TextBox2.Text))
+                My.Forms.Form_kardaks_kalaa1.TextBox13.Text = Trim(TextBox2.Text)
                 My.Forms.Form_kardaks_kalaa1.kardaks()
 
                 K_A = My.Forms.Form_kardaks_kalaa1.m_v_m
