@@ -271,25 +271,25 @@ Partial Public Class Form_DarkhastKharid1
         da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(Ds, "hasab_moein")
-        Dim K As Integer = 0
-        Dim h As Integer = 0
+        Dim satr As Integer = 0
+        Dim found As Integer = 0
         For i = 0 To Ds.Tables("hasab_moein").Rows.Count - 1
             ' The match compares the two code columns joined as text with the entered code, so
             ' codes 12 and 3 and codes 1 and 23 both match "123". When several rows match, the
-            ' last one wins, because K is overwritten.
+            ' last one wins, because satr is overwritten.
             If Trim(Trim(Ds.Tables("hasab_moein").Rows(i).Item(0).ToString) + Trim(Ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t3.Text) Then
-                h = 1
-                K = i
+                found = 1
+                satr = i
             End If
         Next
-        If h = 0 Then
+        If found = 0 Then
             t4.Text = ""
             Exit Sub
         End If
 
-        t4.Text = Trim(Ds.Tables("hasab_moein").Rows(K).Item(2).ToString)
-        Code1D = CInt(Val(Ds.Tables("hasab_moein").Rows(K).Item(0).ToString))
-        Code2D = CInt(Val(Ds.Tables("hasab_moein").Rows(K).Item(1).ToString))
+        t4.Text = Trim(Ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
+        Code1D = CInt(Val(Ds.Tables("hasab_moein").Rows(satr).Item(0).ToString))
+        Code2D = CInt(Val(Ds.Tables("hasab_moein").Rows(satr).Item(1).ToString))
 
         Ds = Nothing
 
@@ -310,24 +310,24 @@ Partial Public Class Form_DarkhastKharid1
         da.SelectCommand.Parameters.AddWithValue("@salmali", codesalmali)
         da.SelectCommand.CommandType = CommandType.Text
         da.Fill(Ds, "hasab_moein")
-        Dim K As Integer = 0
-        Dim h As Integer = 0
+        Dim satr As Integer = 0
+        Dim found As Integer = 0
         For i = 0 To Ds.Tables("hasab_moein").Rows.Count - 1
             ' This lookup works like the one for t3: joined code columns, last match wins, and
             ' Code1M and Code2M stay 0 when nothing matches.
             If Trim(Trim(Ds.Tables("hasab_moein").Rows(i).Item(0).ToString) + Trim(Ds.Tables("hasab_moein").Rows(i).Item(1).ToString)) = Trim(t5.Text) Then
-                h = 1
-                K = i
+                found = 1
+                satr = i
             End If
         Next
-        If h = 0 Then
+        If found = 0 Then
             t6.Text = ""
             Exit Sub
         End If
 
-        t6.Text = Trim(Ds.Tables("hasab_moein").Rows(K).Item(2).ToString)
-        Code1M = CInt(Val(Ds.Tables("hasab_moein").Rows(K).Item(0).ToString))
-        Code2M = CInt(Val(Ds.Tables("hasab_moein").Rows(K).Item(1).ToString))
+        t6.Text = Trim(Ds.Tables("hasab_moein").Rows(satr).Item(2).ToString)
+        Code1M = CInt(Val(Ds.Tables("hasab_moein").Rows(satr).Item(0).ToString))
+        Code2M = CInt(Val(Ds.Tables("hasab_moein").Rows(satr).Item(1).ToString))
 
         Ds = Nothing
 
