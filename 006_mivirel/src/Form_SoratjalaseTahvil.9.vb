@@ -8,8 +8,8 @@ Partial Public Class Form_SoratjalaseTahvil
 
     Private Sub sabt_havale()
         Dim dtc As New DataTable
-        Dim S As Integer
-        Dim h As Integer
+        Dim code_h As Integer
+        Dim radif As Integer
 
 
         Try
@@ -23,38 +23,38 @@ Partial Public Class Form_SoratjalaseTahvil
         ' written.
         dtc = objDbfunctions.FunQry(" select * from SoratjalaseTahvil2 where code_g='" & Val(TextBox1.Text) & "' and  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & "   and noe='b' and havale_moshatgim='1' ", ClsFunction.DataType.DataTable)
         If dtc.Rows.Count < 1 Then Exit Sub
-        S = 1
+        code_h = 1
 
         ' A number already in TextBox6 is reused. Otherwise the next one is max(code_h)+1. MAX
         ' over no rows gives NULL, Val turns that into 0, so the first number is 1.
         If Val(TextBox6.Text) > 0 Then
-            S = Val(TextBox6.Text)
+            code_h = Val(TextBox6.Text)
 
         Else
             dtc = objDbfunctions.FunQry(" select max(code_h) from havale_a1 where  " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & "  and noe='b' ", ClsFunction.DataType.DataTable)
-            If dtc.Rows.Count > 0 Then S = Val(dtc.Rows(0).Item(0).ToString) + 1
+            If dtc.Rows.Count > 0 Then code_h = Val(dtc.Rows(0).Item(0).ToString) + 1
         End If
 
-        h = 1
+        radif = 1
 
-        ' This looks up the number in TextBox6, not S. When no rows match, MAX is NULL and h
+        ' This looks up the number in TextBox6, not the local code_h. When no rows match, MAX is NULL and radif
         ' becomes 1.
         dtc = objDbfunctions.FunQry(" select max(r) from havale_a2 where  code_h=" & Val(TextBox6.Text) & "  and   " & shartsalmalideh & "  code_a=" & Val(TextBox7.Text) & "  and noe='b' ", ClsFunction.DataType.DataTable)
-        If dtc.Rows.Count > 0 Then h = Val(dtc.Rows(0).Item(0).ToString) + 1
-        Dim x As Boolean = False
+        If dtc.Rows.Count > 0 Then radif = Val(dtc.Rows(0).Item(0).ToString) + 1
+        Dim copy_mab As Boolean = False
         Dim dts As New DataTable
         ' When CopyMabHavale is true, the unit value typed in column 10 is kept. Otherwise each
         ' row takes its value from the item ledger.
         dts = objDbfunctions.FunQry("select CopyMabHavale from sabt_asnad  ", ClsFunction.DataType.DataTable)
         If dts.Rows.Count > 0 Then
-            If dts.Rows(0).Item(0) = True Then x = True
+            If dts.Rows(0).Item(0) = True Then copy_mab = True
         End If
 
         Dim sqlcmmd As New System.Data.SqlClient.SqlCommand
         sqlcmmd.Connection = Form_voroda.con
         sqlcmmd.CommandText = "insert into havale_a1(salmali,code_h,date,sharh,code_a,falag,sh_gabz,noe)values(@salmali,@code_h,@date,@sharh,@code_a,@falag,@sh_gabz,@noe)"
         sqlcmmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
-        sqlcmmd.Parameters.AddWithValue("@code_h", S)
+        sqlcmmd.Parameters.AddWithValue("@code_h", code_h)
         sqlcmmd.Parameters.AddWithValue("@date", TextBox2.Text)
         sqlcmmd.Parameters.AddWithValue("@sharh", "")
         sqlcmmd.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
@@ -83,11 +83,11 @@ Partial Public Class Form_SoratjalaseTahvil
                     sqlcmmd.Connection = Form_voroda.con
                     sqlcmmd.CommandText = "insert into havale_a2(salmali,code_h,code_a,r,code_k_k,code_m_k,code_h_k,tadad,mab_v,noe,sh_gabz,sh_amval)values(@salmali,@code_h,@code_a,@r,@code_k_k,@code_m_k,@code_h_k,@tadad,@mab_v,@noe,@sh_gabz,@sh_amval)"
                     sqlcmmd.Parameters.AddWithValue("@salmali", Form_main.TextBox5.Text)
-                    sqlcmmd.Parameters.AddWithValue("@code_h", S)
+                    sqlcmmd.Parameters.AddWithValue("@code_h", code_h)
                     sqlcmmd.Parameters.AddWithValue("@code_a", Val(TextBox7.Text))
                     ' Row numbers depend on the grid index, not on how many rows were checked. For
-                    ' example, h=1 and i=0 give r=1, and unchecked rows leave gaps.
-                    sqlcmmd.Parameters.AddWithValue("@r", i + h)
+                    ' example, radif=1 and i=0 give r=1, and unchecked rows leave gaps.
+                    sqlcmmd.Parameters.AddWithValue("@r", i + radif)
                     sqlcmmd.Parameters.AddWithValue("@code_k_k", Val(DataGridView1.Rows(i).Cells(12).Value.ToString))
                     sqlcmmd.Parameters.AddWithValue("@code_m_k", Val(DataGridView1.Rows(i).Cells(13).Value.ToString))
                     sqlcmmd.Parameters.AddWithValue("@code_h_k", Val(DataGridView1.Rows(i).Cells(3).Value.ToString))
@@ -96,7 +96,7 @@ Partial Public Class Form_SoratjalaseTahvil
 
                     ' Form_kardaks_kalaa1 is reset and reloaded for every row, because c_g_k,
                     ' c_m_k and the date change the value it returns.
-                    If x = False Then
+                    If copy_mab = False Then
                         Form_kardaks_kalaa1.new1()
                         Form_kardaks_kalaa1.TextBox6.Text = Val(TextBox7.Text)
                         Form_kardaks_kalaa1.c_g_k = Val(DataGridView1.Rows(i).Cells(12).Value.ToString)
@@ -124,7 +124,7 @@ Partial Public Class Form_SoratjalaseTahvil
             Form_Havale_Anbar_riyali_amval.shartsalmalideh = shartsalmalideh
             Form_Havale_Anbar_riyali_amval.TextBox7.Text = Val(TextBox7.Text)
             Form_Havale_Anbar_riyali_amval.TextBox10.Text = Trim(TextBox8.Text)
-            Form_Havale_Anbar_riyali_amval.TextBox1.Text = S
+            Form_Havale_Anbar_riyali_amval.TextBox1.Text = code_h
             Form_Havale_Anbar_riyali_amval.ShowDialog()
 
         End If
