@@ -115,18 +115,18 @@ Partial Public Class Form_SoratjalaseTahvil
                     If DataGridView1.CurrentCell.ColumnIndex = 19 Then
                         dt = objDbfunctions.FunQry("SELECT * FROM   pish_farz where salmali='" & Replace(codesalmali, "'", "''") & "' and  r='19' ", ClsFunction.DataType.DataTable)
                     End If
-                    Dim ss As String = ""
+                    Dim shart As String = ""
                     If dt.Rows.Count > 0 Then
                         If Val(dt.Rows(0)("code1").ToString) > 0 Then
                             ' Val turns code1 into a number before it is written into the filter.
                             ' For example, a code1 of "12" gives " and code_g='12' ".
-                            ss += " and code_g='" & Val(dt.Rows(0)("code1").ToString) & "' "
+                            shart += " and code_g='" & Val(dt.Rows(0)("code1").ToString) & "' "
                         End If
                     End If
 
                     ' set_data is shared with the dialog. Its fields are cleared before the dialog
                     ' opens, so code_g > 0 afterwards means a selection was made in this dialog.
-                    set_data.sa = ss
+                    set_data.sa = shart
                     set_data.id_salmali = codesalmali
                     set_data.date_roze = RTrim(Form_main.data1)
                     set_data.code_h = ""
