@@ -15,7 +15,7 @@ Partial Public Class Form_mojode_aval_dorea_m
     ''' </summary>
     Private Function data() As Boolean
         Dim flag As Boolean = False
-        Dim x, y As Integer
+        Dim rooz_ta_aval, rooz_ta_akhar As Integer
         If IsDate(ShamsiToMiladi(TextBox2.Text)) = False Then
             Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, MsgBoxStyle.OkOnly)
         Else
@@ -31,12 +31,12 @@ Partial Public Class Form_mojode_aval_dorea_m
             ' Rows(0) below throws if no sal_mali row matches that name. Columns 2 and 3 are read
             ' as the start and end dates of the fiscal year.
             da.Fill(ds, "sal_mali1")
-            x = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
-            y = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
+            rooz_ta_aval = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
+            rooz_ta_akhar = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
 
-            ' The range check uses the day differences x and y, so it compares dates rather than
-            ' text and does not depend on zero-padded months or days.
-            If x <= 0 And y >= 0 Then
+            ' The range check uses the day differences rooz_ta_aval and rooz_ta_akhar, so it compares
+            ' dates rather than text and does not depend on zero-padded months or days.
+            If rooz_ta_aval <= 0 And rooz_ta_akhar >= 0 Then
                 ' With no entry code yet, neighbours are found relative to max_code(). Otherwise
                 ' they are found relative to the code typed in TextBox1.
                 If Trim(TextBox1.Text) = "" Then
