@@ -39,10 +39,10 @@ Partial Public Class Form_entegal_anbar_m
             ' query does not.
             da.SelectCommand.Parameters.AddWithValue("@salmali", If(codesalmali, ""))
 
-            Dim n As Integer
-            Dim m As Integer
-            n = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
-            m = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
+            Dim rooz_ta_aval As Integer
+            Dim rooz_ta_akhar As Integer
+            rooz_ta_aval = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(2).ToString))
+            rooz_ta_akhar = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds.Tables("sal_mali1").Rows(0).Item(3).ToString))
             ' This range test compares the raw text, not converted dates. It holds only when the
             ' entered date and the stored bounds share the same fixed-width, year-first layout.
             If Trim((TextBox2.Text)) >= Trim(ds.Tables("sal_mali1").Rows(0).Item(2).ToString) And Trim((TextBox2.Text)) <= Trim(ds.Tables("sal_mali1").Rows(0).Item(3).ToString) Then
