@@ -19,7 +19,7 @@ Partial Public Class Form_entegal_anbar_r1
         If (Not IsDate(ShamsiToMiladi(TextBox2.Text))) = True Then
             Call Pmsgbox.ShowMessage(1, "لطفا تاریخ را صحیح وارد نمایید", "خطا ", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign)
         Else
-            Dim z1, z2 As Integer
+            Dim rooz_ta_aval, rooz_ta_akhar As Integer
             Dim da1 As New SqlDataAdapter
             Dim ds1 As New DataSet
             da1.SelectCommand = New SqlClient.SqlCommand
@@ -32,8 +32,8 @@ Partial Public Class Form_entegal_anbar_r1
             da1.Fill(ds1, "sal_mali1")
             ' Expects a matching sal_mali row; columns 2 and 3 are read as the year's first and
             ' last dates.
-            z1 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(2).ToString))
-            z2 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(3).ToString))
+            rooz_ta_aval = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(2).ToString))
+            rooz_ta_akhar = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(ds1.Tables("sal_mali1").Rows(0).Item(3).ToString))
             ' The fiscal-year check compares trimmed text, so it follows date order only when both
             ' sides use the same zero-padded year/month/day layout, e.g. "1402/01/05" <
             ' "1402/11/01". Dates written without padding would sort out of order.
