@@ -289,7 +289,7 @@ Partial Public Class Form_factor_forosh_a
     Private Function date1() As Boolean
 
 
-        Dim num1, num2 As Integer
+        Dim rooz_ta_aval, rooz_ta_akhar As Integer
 
         Dim dataAdapter As SqlDataAdapter
         Dim dataSet As DataSet
@@ -314,8 +314,8 @@ Partial Public Class Form_factor_forosh_a
             dataAdapter.Fill(dataSet, "sal_mali1")
 
             Try
-                num1 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(dataSet.Tables("sal_mali1").Rows(0).Item(2).ToString))
-                num2 = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(dataSet.Tables("sal_mali1").Rows(0).Item(3).ToString))
+                rooz_ta_aval = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(dataSet.Tables("sal_mali1").Rows(0).Item(2).ToString))
+                rooz_ta_akhar = DateDiff("d", ShamsiToMiladi(TextBox2.Text), ShamsiToMiladi(dataSet.Tables("sal_mali1").Rows(0).Item(3).ToString))
             Catch ex As Exception
 
             End Try
